@@ -1,0 +1,142 @@
+Option Compare Text
+
+''' <summary>
+''' One bank account row held in BankDPExposureRequest.BankDetail. It has its own change flag, so
+''' changed rows can be picked out from unchanged ones.
+''' </summary>
+Public Class BankDetail
+    Inherits RequestStructBase
+   
+    ''' <summary>
+    ''' Without this, the auto-property below has no initializer and would be Nothing. A new row
+    ''' starts as "N", the same unchanged state the request-level flags start with.
+    ''' </summary>
+    Public Sub New()
+        BankChanged = "N"
+     
+    End Sub
+    Public Property BankChanged As String
+
+    Public Property DefaultFlag As String
+        Get
+            Return _DefaultFlag
+        End Get
+        Set(ByVal value As String)
+            ' Called before the assignment so the previous value is what gets compared with the
+            ' new one.
+            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            _DefaultFlag = value
+            OnPropertyChanged("DefaultFlag")
+        End Set
+    End Property
+    Private _DefaultFlag As String = String.Empty
+
+    Public Property BankCode As String
+        Get
+            Return _BankCode
+        End Get
+        Set(ByVal value As String)
+            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            _BankCode = value
+            OnPropertyChanged("BankCode")
+        End Set
+    End Property
+    Private _BankCode As String = String.Empty
+
+    Public Property BankName As String
+        Get
+            Return _BankName
+        End Get
+        Set(ByVal value As String)
+            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            _BankName = value
+            OnPropertyChanged("BankName")
+        End Set
+    End Property
+    Private _BankName As String = String.Empty
+
+    Public Property ACNo As String
+        Get
+            Return _ACNo
+        End Get
+        Set(ByVal value As String)
+            ' The account number is compared against its own previous value before it is stored.
+            PropertyValueChanged(_ACNo, value, BankChanged, "Y", "N")
+            _ACNo = value
+            OnPropertyChanged("ACNo")
+        End Set
+    End Property
+    Private _ACNo As String = String.Empty
+
+    ''' <summary>
+    ''' Int16 account type; it has no initializer and starts at 0.
+    ''' </summary>
+    Public Property ACType As Int16
+        Get
+            Return _ACType
+        End Get
+        Set(ByVal value As Int16)
+            PropertyValueChanged(_ACType, value, BankChanged, "Y", "N")
+            _ACType = value
+            OnPropertyChanged("ACType")
+        End Set
+    End Property
+    Private _ACType As Int16
+
+    Public Property BranchCode As String
+        Get
+            Return _BranchCode
+        End Get
+        Set(ByVal value As String)
+            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            _BranchCode = value
+            OnPropertyChanged("BranchCode")
+        End Set
+    End Property
+    Private _BranchCode As String = String.Empty
+    Public Property MicrCode As String
+        Get
+            Return _MicrCode
+        End Get
+        Set(ByVal value As String)
+            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            _MicrCode = value
+            OnPropertyChanged("MicrCode")
+        End Set
+    End Property
+    Private _MicrCode As String = String.Empty
+    Public Property RTGSName As String
+        Get
+            Return _RTGSName
+        End Get
+        Set(ByVal value As String)
+            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            _RTGSName = value
+            OnPropertyChanged("RTGSName")
+        End Set
+    End Property
+    Private _RTGSName As String = String.Empty
+    Public Property IFSCCode As String
+        Get
+            Return _IFSCCode
+        End Get
+        Set(ByVal value As String)
+            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            _IFSCCode = value
+            OnPropertyChanged("IFSCCode")
+        End Set
+    End Property
+    Private _IFSCCode As String = String.Empty
+    Public Property AcName As String
+        Get
+            Return _AcName
+        End Get
+        Set(ByVal value As String)
+            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            _AcName = value
+            OnPropertyChanged("AcName")
+        End Set
+    End Property
+    Private _AcName As String = String.Empty
+    
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmAgentMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

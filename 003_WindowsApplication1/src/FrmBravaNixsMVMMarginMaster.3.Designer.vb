@@ -1,0 +1,4 @@
+Partial Class FrmBravaNixsMVMMarginMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

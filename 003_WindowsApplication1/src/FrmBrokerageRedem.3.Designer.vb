@@ -1,0 +1,4 @@
+Partial Class FrmBrokerageRedem
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

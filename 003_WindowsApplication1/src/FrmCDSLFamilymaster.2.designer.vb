@@ -1,0 +1,805 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmCDSLFamilymaster
+    Inherits FrmCDSLBase
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmCDSLFamilymaster))
+        Me.LayCtrlZonal = New DevExpress.XtraLayout.LayoutControl()
+        Me.leBranch = New DevExpress.XtraEditors.LookUpEdit()
+        Me.TextEdit1 = New DevExpress.XtraEditors.TextEdit()
+        Me.grConFirmDetails = New DevExpress.XtraGrid.GridControl()
+        Me.grVwFirmDetails = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.RepChkSelect = New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
+        Me.ntxtPinCode = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtAdd3 = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtState = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtCity = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtAdd2 = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtAdd1 = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtFamilyName = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtFamilyCode = New DevExpress.XtraEditors.TextEdit()
+        Me.chkCboEditFirmNo = New DevExpress.XtraEditors.CheckedComboBoxEdit()
+        Me.imageCollection1 = New DevExpress.Utils.ImageCollection(Me.components)
+        Me.LayCtrlRootGrp = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem2 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlGroup2 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.LayoutControlItem5 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.TabbedControlGroup1 = New DevExpress.XtraLayout.TabbedControlGroup()
+        Me.LayoutControlGroup3 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.LayoutControlItem6 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem8 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem10 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.layitemCity = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.layitemState = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem9 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.SimpleLabelItem5 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem8 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem9 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem11 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.EmptySpaceItem2 = New DevExpress.XtraLayout.EmptySpaceItem()
+        Me.EmptySpaceItem3 = New DevExpress.XtraLayout.EmptySpaceItem()
+        Me.layitemCountry = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.SimpleLabelItem6 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem1 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem3 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.LayoutControlItem3 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.SimpleSeparator1 = New DevExpress.XtraLayout.SimpleSeparator()
+        Me.LayoutControlItem4 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.SimpleLabelItem4 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem2 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.grconDPDetails = New DevExpress.XtraGrid.GridControl()
+        Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.LayoutControlItem11 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.EmptySpaceItem1 = New DevExpress.XtraLayout.EmptySpaceItem()
+        Me.EmptySpaceItem4 = New DevExpress.XtraLayout.EmptySpaceItem()
+        CType(Me.StyleController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.MainPanel, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.MainPanel.SuspendLayout()
+        CType(Me.grConAllData, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.moDataTable, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayCtrlZonal, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.LayCtrlZonal.SuspendLayout()
+        CType(Me.leBranch.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TextEdit1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grConFirmDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grVwFirmDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepChkSelect, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ntxtPinCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAdd3.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtState.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtCity.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAdd2.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAdd1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtFamilyName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtFamilyCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkCboEditFirmNo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imageCollection1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayCtrlRootGrp, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TabbedControlGroup1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.layitemCity, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.layitemState, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EmptySpaceItem2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EmptySpaceItem3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.layitemCountry, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleSeparator1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grconDPDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EmptySpaceItem4, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'StyleController
+        '
+        Me.StyleController.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!)
+        Me.StyleController.Appearance.Options.UseFont = True
+        Me.StyleController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.StyleController.AppearanceDisabled.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceDisabled.ForeColor = System.Drawing.Color.Blue
+        Me.StyleController.AppearanceDisabled.Options.UseBackColor = True
+        Me.StyleController.AppearanceDisabled.Options.UseFont = True
+        Me.StyleController.AppearanceDisabled.Options.UseForeColor = True
+        Me.StyleController.AppearanceDropDown.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceDropDown.Options.UseFont = True
+        Me.StyleController.AppearanceDropDownHeader.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.StyleController.AppearanceFocused.BackColor = System.Drawing.Color.Gold
+        Me.StyleController.AppearanceFocused.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceFocused.Options.UseBackColor = True
+        Me.StyleController.AppearanceFocused.Options.UseFont = True
+        Me.StyleController.AppearanceReadOnly.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceReadOnly.ForeColor = System.Drawing.Color.Black
+        Me.StyleController.AppearanceReadOnly.Options.UseFont = True
+        Me.StyleController.AppearanceReadOnly.Options.UseForeColor = True
+        '
+        'MainPanel
+        '
+        Me.MainPanel.Controls.Add(Me.LayCtrlZonal)
+        Me.MainPanel.Size = New System.Drawing.Size(616, 407)
+        Me.MainPanel.Controls.SetChildIndex(Me.grConAllData, 0)
+        Me.MainPanel.Controls.SetChildIndex(Me.LayCtrlZonal, 0)
+        '
+        'grConAllData
+        '
+        Me.grConAllData.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(2)
+        Me.grConAllData.Location = New System.Drawing.Point(2, 297)
+        Me.grConAllData.Size = New System.Drawing.Size(612, 108)
+        '
+        'LayCtrlZonal
+        '
+        Me.LayCtrlZonal.Controls.Add(Me.leBranch)
+        Me.LayCtrlZonal.Controls.Add(Me.TextEdit1)
+        Me.LayCtrlZonal.Controls.Add(Me.grConFirmDetails)
+        Me.LayCtrlZonal.Controls.Add(Me.ntxtPinCode)
+        Me.LayCtrlZonal.Controls.Add(Me.ctxtAdd3)
+        Me.LayCtrlZonal.Controls.Add(Me.ctxtState)
+        Me.LayCtrlZonal.Controls.Add(Me.ctxtCity)
+        Me.LayCtrlZonal.Controls.Add(Me.ctxtAdd2)
+        Me.LayCtrlZonal.Controls.Add(Me.ctxtAdd1)
+        Me.LayCtrlZonal.Controls.Add(Me.ctxtFamilyName)
+        Me.LayCtrlZonal.Controls.Add(Me.ctxtFamilyCode)
+        Me.LayCtrlZonal.Controls.Add(Me.chkCboEditFirmNo)
+        Me.LayCtrlZonal.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LayCtrlZonal.Images = Me.imageCollection1
+        Me.LayCtrlZonal.Location = New System.Drawing.Point(2, 2)
+        Me.LayCtrlZonal.Margin = New System.Windows.Forms.Padding(2)
+        Me.LayCtrlZonal.Name = "LayCtrlZonal"
+        Me.LayCtrlZonal.OptionsCustomizationForm.DesignTimeCustomizationFormPositionAndSize = New System.Drawing.Rectangle(207, 329, 250, 350)
+        Me.LayCtrlZonal.OptionsFocus.AllowFocusTabbedGroups = False
+        Me.LayCtrlZonal.Root = Me.LayCtrlRootGrp
+        Me.LayCtrlZonal.Size = New System.Drawing.Size(612, 295)
+        Me.LayCtrlZonal.StyleController = Me.StyleController
+        Me.LayCtrlZonal.TabIndex = 19
+        Me.LayCtrlZonal.Text = "LayCtrlSubFamily"
+        '
+        'leBranch
+        '
+        Me.leBranch.Location = New System.Drawing.Point(124, 56)
+        Me.leBranch.Margin = New System.Windows.Forms.Padding(2)
+        Me.leBranch.Name = "leBranch"
+        Me.leBranch.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.leBranch.Properties.Appearance.Options.UseFont = True
+        Me.leBranch.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leBranch.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.Space)
+        Me.leBranch.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("BranchCode", "Code", 30, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("BranchName", "Branch Name", 80, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default)})
+        Me.leBranch.Properties.DisplayMember = "BranchName"
+        Me.leBranch.Properties.NullText = ""
+        Me.leBranch.Properties.PopupWidth = 110
+        Me.leBranch.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
+        Me.leBranch.Properties.ValueMember = "BranchCode"
+        Me.leBranch.Size = New System.Drawing.Size(297, 20)
+        Me.leBranch.StyleController = Me.LayCtrlZonal
+        Me.leBranch.TabIndex = 3
+        '
+        'TextEdit1
+        '
+        Me.TextEdit1.Location = New System.Drawing.Point(325, 256)
+        Me.TextEdit1.Margin = New System.Windows.Forms.Padding(2)
+        Me.TextEdit1.Name = "TextEdit1"
+        Me.TextEdit1.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextEdit1.Properties.Appearance.Options.UseFont = True
+        Me.TextEdit1.Size = New System.Drawing.Size(91, 20)
+        Me.TextEdit1.StyleController = Me.LayCtrlZonal
+        Me.TextEdit1.TabIndex = 12
+        '
+        'grConFirmDetails
+        '
+        Me.grConFirmDetails.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(2)
+        Me.grConFirmDetails.Location = New System.Drawing.Point(430, 55)
+        Me.grConFirmDetails.MainView = Me.grVwFirmDetails
+        Me.grConFirmDetails.Margin = New System.Windows.Forms.Padding(2)
+        Me.grConFirmDetails.Name = "grConFirmDetails"
+        Me.grConFirmDetails.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepChkSelect})
+        Me.grConFirmDetails.Size = New System.Drawing.Size(169, 227)
+        Me.grConFirmDetails.TabIndex = 2
+        Me.grConFirmDetails.TabStop = False
+        Me.grConFirmDetails.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grVwFirmDetails})
+        '
+        'grVwFirmDetails
+        '
+        Me.grVwFirmDetails.GridControl = Me.grConFirmDetails
+        Me.grVwFirmDetails.Name = "grVwFirmDetails"
+        Me.grVwFirmDetails.OptionsView.ShowGroupPanel = False
+        '
+        'RepChkSelect
+        '
+        Me.RepChkSelect.AutoHeight = False
+        Me.RepChkSelect.Caption = "Check"
+        Me.RepChkSelect.CheckStyle = CType(-1, DevExpress.XtraEditors.Controls.CheckStyles)
+        Me.RepChkSelect.Name = "RepChkSelect"
+        Me.RepChkSelect.NullStyle = DevExpress.XtraEditors.Controls.StyleIndeterminate.Unchecked
+        Me.RepChkSelect.ValueChecked = CType("1", Object)
+        Me.RepChkSelect.ValueGrayed = CType("0", Object)
+        Me.RepChkSelect.ValueUnchecked = CType("0", Object)
+        '
+        'ntxtPinCode
+        '
+        Me.ntxtPinCode.Location = New System.Drawing.Point(325, 232)
+        Me.ntxtPinCode.Margin = New System.Windows.Forms.Padding(2)
+        Me.ntxtPinCode.Name = "ntxtPinCode"
+        Me.ntxtPinCode.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ntxtPinCode.Properties.Appearance.Options.UseFont = True
+        Me.ntxtPinCode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ntxtPinCode.Properties.MaxLength = 6
+        Me.ntxtPinCode.Size = New System.Drawing.Size(91, 20)
+        Me.ntxtPinCode.StyleController = Me.LayCtrlZonal
+        Me.ntxtPinCode.TabIndex = 10
+        '
+        'ctxtAdd3
+        '
+        Me.ctxtAdd3.Location = New System.Drawing.Point(126, 208)
+        Me.ctxtAdd3.Margin = New System.Windows.Forms.Padding(2)
+        Me.ctxtAdd3.Name = "ctxtAdd3"
+        Me.ctxtAdd3.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtAdd3.Properties.Appearance.Options.UseFont = True
+        Me.ctxtAdd3.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAdd3.Properties.MaxLength = 30
+        Me.ctxtAdd3.Size = New System.Drawing.Size(290, 20)
+        Me.ctxtAdd3.StyleController = Me.LayCtrlZonal
+        Me.ctxtAdd3.TabIndex = 8
+        '
+        'ctxtState
+        '
+        Me.ctxtState.Location = New System.Drawing.Point(126, 256)
+        Me.ctxtState.Margin = New System.Windows.Forms.Padding(2)
+        Me.ctxtState.Name = "ctxtState"
+        Me.ctxtState.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtState.Properties.Appearance.Options.UseFont = True
+        Me.ctxtState.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtState.Properties.MaxLength = 25
+        Me.ctxtState.Size = New System.Drawing.Size(130, 20)
+        Me.ctxtState.StyleController = Me.LayCtrlZonal
+        Me.ctxtState.TabIndex = 11
+        '
+        'ctxtCity
+        '
+        Me.ctxtCity.Location = New System.Drawing.Point(126, 232)
+        Me.ctxtCity.Margin = New System.Windows.Forms.Padding(2)
+        Me.ctxtCity.Name = "ctxtCity"
+        Me.ctxtCity.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtCity.Properties.Appearance.Options.UseFont = True
+        Me.ctxtCity.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtCity.Properties.MaxLength = 25
+        Me.ctxtCity.Size = New System.Drawing.Size(130, 20)
+        Me.ctxtCity.StyleController = Me.LayCtrlZonal
+        Me.ctxtCity.TabIndex = 9
+        '
+        'ctxtAdd2
+        '
+        Me.ctxtAdd2.Location = New System.Drawing.Point(126, 184)
+        Me.ctxtAdd2.Margin = New System.Windows.Forms.Padding(2)
+        Me.ctxtAdd2.Name = "ctxtAdd2"
+        Me.ctxtAdd2.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtAdd2.Properties.Appearance.Options.UseFont = True
+        Me.ctxtAdd2.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAdd2.Properties.MaxLength = 30
+        Me.ctxtAdd2.Size = New System.Drawing.Size(290, 20)
+        Me.ctxtAdd2.StyleController = Me.LayCtrlZonal
+        Me.ctxtAdd2.TabIndex = 7
+        '
+        'ctxtAdd1
+        '
+        Me.ctxtAdd1.Location = New System.Drawing.Point(126, 160)
+        Me.ctxtAdd1.Margin = New System.Windows.Forms.Padding(2)
+        Me.ctxtAdd1.Name = "ctxtAdd1"
+        Me.ctxtAdd1.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtAdd1.Properties.Appearance.Options.UseFont = True
+        Me.ctxtAdd1.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAdd1.Properties.MaxLength = 30
+        Me.ctxtAdd1.Size = New System.Drawing.Size(290, 20)
+        Me.ctxtAdd1.StyleController = Me.LayCtrlZonal
+        Me.ctxtAdd1.TabIndex = 6
+        '
+        'ctxtFamilyName
+        '
+        Me.ctxtFamilyName.Location = New System.Drawing.Point(124, 104)
+        Me.ctxtFamilyName.Margin = New System.Windows.Forms.Padding(2)
+        Me.ctxtFamilyName.Name = "ctxtFamilyName"
+        Me.ctxtFamilyName.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtFamilyName.Properties.Appearance.Options.UseFont = True
+        Me.ctxtFamilyName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtFamilyName.Properties.MaxLength = 30
+        Me.ctxtFamilyName.Size = New System.Drawing.Size(297, 20)
+        Me.ctxtFamilyName.StyleController = Me.LayCtrlZonal
+        Me.ctxtFamilyName.TabIndex = 5
+        '
+        'ctxtFamilyCode
+        '
+        Me.ctxtFamilyCode.Location = New System.Drawing.Point(124, 80)
+        Me.ctxtFamilyCode.Margin = New System.Windows.Forms.Padding(2)
+        Me.ctxtFamilyCode.Name = "ctxtFamilyCode"
+        Me.ctxtFamilyCode.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtFamilyCode.Properties.Appearance.Options.UseFont = True
+        Me.ctxtFamilyCode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtFamilyCode.Properties.MaxLength = 10
+        Me.ctxtFamilyCode.Size = New System.Drawing.Size(297, 20)
+        Me.ctxtFamilyCode.StyleController = Me.LayCtrlZonal
+        Me.ctxtFamilyCode.TabIndex = 4
+        '
+        'chkCboEditFirmNo
+        '
+        Me.chkCboEditFirmNo.Location = New System.Drawing.Point(124, 32)
+        Me.chkCboEditFirmNo.Margin = New System.Windows.Forms.Padding(2)
+        Me.chkCboEditFirmNo.Name = "chkCboEditFirmNo"
+        Me.chkCboEditFirmNo.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkCboEditFirmNo.Properties.Appearance.Options.UseFont = True
+        Me.chkCboEditFirmNo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.chkCboEditFirmNo.Size = New System.Drawing.Size(297, 20)
+        Me.chkCboEditFirmNo.StyleController = Me.LayCtrlZonal
+        Me.chkCboEditFirmNo.TabIndex = 0
+        '
+        'imageCollection1
+        '
+        Me.imageCollection1.ImageStream = CType(resources.GetObject("imageCollection1.ImageStream"), DevExpress.Utils.ImageCollectionStreamer)
+        Me.imageCollection1.Images.SetKeyName(5, "industry-icon.png")
+        '
+        'LayCtrlRootGrp
+        '
+        Me.LayCtrlRootGrp.AppearanceGroup.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayCtrlRootGrp.AppearanceGroup.Options.UseFont = True
+        Me.LayCtrlRootGrp.CustomizationFormText = "LayCtrlRootGrp"
+        Me.LayCtrlRootGrp.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
+        Me.LayCtrlRootGrp.GroupBordersVisible = False
+        Me.LayCtrlRootGrp.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlGroup1})
+        Me.LayCtrlRootGrp.Name = "Root"
+        Me.LayCtrlRootGrp.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayCtrlRootGrp.Size = New System.Drawing.Size(612, 295)
+        Me.LayCtrlRootGrp.TextVisible = False
+        '
+        'LayoutControlGroup1
+        '
+        Me.LayoutControlGroup1.AppearanceGroup.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Bold)
+        Me.LayoutControlGroup1.AppearanceGroup.Options.UseFont = True
+        Me.LayoutControlGroup1.AppearanceItemCaption.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlGroup1.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlGroup1.CaptionImageOptions.Image = CType(resources.GetObject("LayoutControlGroup1.CaptionImageOptions.Image"), System.Drawing.Image)
+        Me.LayoutControlGroup1.CaptionImageOptions.ImageIndex = 3
+        Me.LayoutControlGroup1.CustomizationFormText = "Sub Family Details"
+        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem1, Me.LayoutControlItem2, Me.LayoutControlGroup2, Me.TabbedControlGroup1, Me.SimpleLabelItem1, Me.SimpleLabelItem3, Me.LayoutControlItem3, Me.SimpleSeparator1, Me.LayoutControlItem4, Me.SimpleLabelItem4, Me.SimpleLabelItem2})
+        Me.LayoutControlGroup1.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlGroup1.Name = "LayoutControlGroup1"
+        Me.LayoutControlGroup1.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup1.Size = New System.Drawing.Size(608, 291)
+        Me.LayoutControlGroup1.Spacing = New DevExpress.XtraLayout.Utils.Padding(1, 1, 1, 1)
+        Me.LayoutControlGroup1.Text = "  Family Details"
+        '
+        'LayoutControlItem1
+        '
+        Me.LayoutControlItem1.Control = Me.chkCboEditFirmNo
+        Me.LayoutControlItem1.CustomizationFormText = "LayoutControlItem1"
+        Me.LayoutControlItem1.Location = New System.Drawing.Point(116, 0)
+        Me.LayoutControlItem1.Name = "LayoutControlItem1"
+        Me.LayoutControlItem1.Size = New System.Drawing.Size(301, 24)
+        Me.LayoutControlItem1.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem1.TextVisible = False
+        '
+        'LayoutControlItem2
+        '
+        Me.LayoutControlItem2.Control = Me.ctxtFamilyCode
+        Me.LayoutControlItem2.CustomizationFormText = "LayoutControlItem2"
+        Me.LayoutControlItem2.Location = New System.Drawing.Point(116, 48)
+        Me.LayoutControlItem2.Name = "LayoutControlItem2"
+        Me.LayoutControlItem2.Size = New System.Drawing.Size(301, 24)
+        Me.LayoutControlItem2.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem2.TextVisible = False
+        '
+        'LayoutControlGroup2
+        '
+        Me.LayoutControlGroup2.CustomizationFormText = "DP Details "
+        Me.LayoutControlGroup2.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem5})
+        Me.LayoutControlGroup2.Location = New System.Drawing.Point(417, 0)
+        Me.LayoutControlGroup2.Name = "LayoutControlGroup2"
+        Me.LayoutControlGroup2.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup2.Size = New System.Drawing.Size(183, 259)
+        Me.LayoutControlGroup2.Text = "DP Details "
+        '
+        'LayoutControlItem5
+        '
+        Me.LayoutControlItem5.Control = Me.grConFirmDetails
+        Me.LayoutControlItem5.CustomizationFormText = "LayoutControlItem5"
+        Me.LayoutControlItem5.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlItem5.Name = "LayoutControlItem5"
+        Me.LayoutControlItem5.Size = New System.Drawing.Size(173, 231)
+        Me.LayoutControlItem5.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem5.TextVisible = False
+        '
+        'TabbedControlGroup1
+        '
+        Me.TabbedControlGroup1.CustomizationFormText = "TabbedControlGroup1"
+        Me.TabbedControlGroup1.Location = New System.Drawing.Point(0, 98)
+        Me.TabbedControlGroup1.Name = "TabbedControlGroup1"
+        Me.TabbedControlGroup1.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.TabbedControlGroup1.SelectedTabPage = Me.LayoutControlGroup3
+        Me.TabbedControlGroup1.SelectedTabPageIndex = 0
+        Me.TabbedControlGroup1.Size = New System.Drawing.Size(417, 161)
+        Me.TabbedControlGroup1.TabPages.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlGroup3})
+        '
+        'LayoutControlGroup3
+        '
+        Me.LayoutControlGroup3.AppearanceTabPage.Header.Font = New System.Drawing.Font("Bookman Old Style", 7.8!)
+        Me.LayoutControlGroup3.AppearanceTabPage.Header.Options.UseFont = True
+        Me.LayoutControlGroup3.AppearanceTabPage.HeaderActive.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlGroup3.AppearanceTabPage.HeaderActive.Options.UseFont = True
+        Me.LayoutControlGroup3.CaptionImageOptions.Image = CType(resources.GetObject("LayoutControlGroup3.CaptionImageOptions.Image"), System.Drawing.Image)
+        Me.LayoutControlGroup3.CaptionImageOptions.ImageIndex = 1
+        Me.LayoutControlGroup3.CustomizationFormText = " Address Info"
+        Me.LayoutControlGroup3.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem6, Me.LayoutControlItem8, Me.LayoutControlItem10, Me.layitemCity, Me.layitemState, Me.LayoutControlItem9, Me.SimpleLabelItem5, Me.SimpleLabelItem8, Me.SimpleLabelItem9, Me.SimpleLabelItem11, Me.EmptySpaceItem2, Me.EmptySpaceItem3, Me.layitemCountry, Me.SimpleLabelItem6, Me.EmptySpaceItem1, Me.EmptySpaceItem4})
+        Me.LayoutControlGroup3.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlGroup3.Name = "LayoutControlGroup3"
+        Me.LayoutControlGroup3.Padding = New DevExpress.XtraLayout.Utils.Padding(5, 5, 5, 5)
+        Me.LayoutControlGroup3.Size = New System.Drawing.Size(407, 126)
+        Me.LayoutControlGroup3.Text = " Address Info"
+        '
+        'LayoutControlItem6
+        '
+        Me.LayoutControlItem6.Control = Me.ctxtAdd1
+        Me.LayoutControlItem6.CustomizationFormText = "LayoutControlItem6"
+        Me.LayoutControlItem6.Location = New System.Drawing.Point(113, 0)
+        Me.LayoutControlItem6.Name = "LayoutControlItem6"
+        Me.LayoutControlItem6.Size = New System.Drawing.Size(294, 24)
+        Me.LayoutControlItem6.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem6.TextVisible = False
+        '
+        'LayoutControlItem8
+        '
+        Me.LayoutControlItem8.Control = Me.ctxtAdd3
+        Me.LayoutControlItem8.CustomizationFormText = "LayoutControlItem8"
+        Me.LayoutControlItem8.Location = New System.Drawing.Point(113, 48)
+        Me.LayoutControlItem8.Name = "LayoutControlItem8"
+        Me.LayoutControlItem8.Size = New System.Drawing.Size(294, 24)
+        Me.LayoutControlItem8.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem8.TextVisible = False
+        '
+        'LayoutControlItem10
+        '
+        Me.LayoutControlItem10.Control = Me.ctxtAdd2
+        Me.LayoutControlItem10.CustomizationFormText = "LayoutControlItem10"
+        Me.LayoutControlItem10.Location = New System.Drawing.Point(113, 24)
+        Me.LayoutControlItem10.Name = "LayoutControlItem10"
+        Me.LayoutControlItem10.Size = New System.Drawing.Size(294, 24)
+        Me.LayoutControlItem10.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem10.TextVisible = False
+        '
+        'layitemCity
+        '
+        Me.layitemCity.Control = Me.ctxtCity
+        Me.layitemCity.CustomizationFormText = "layitemCity"
+        Me.layitemCity.Location = New System.Drawing.Point(113, 72)
+        Me.layitemCity.Name = "layitemCity"
+        Me.layitemCity.Size = New System.Drawing.Size(134, 24)
+        Me.layitemCity.TextSize = New System.Drawing.Size(0, 0)
+        Me.layitemCity.TextVisible = False
+        '
+        'layitemState
+        '
+        Me.layitemState.Control = Me.ctxtState
+        Me.layitemState.CustomizationFormText = "LayoutControlItem12"
+        Me.layitemState.Location = New System.Drawing.Point(113, 96)
+        Me.layitemState.Name = "layitemState"
+        Me.layitemState.Size = New System.Drawing.Size(134, 30)
+        Me.layitemState.TextSize = New System.Drawing.Size(0, 0)
+        Me.layitemState.TextVisible = False
+        '
+        'LayoutControlItem9
+        '
+        Me.LayoutControlItem9.Control = Me.ntxtPinCode
+        Me.LayoutControlItem9.CustomizationFormText = "LayoutControlItem9"
+        Me.LayoutControlItem9.Location = New System.Drawing.Point(312, 72)
+        Me.LayoutControlItem9.Name = "LayoutControlItem9"
+        Me.LayoutControlItem9.Size = New System.Drawing.Size(95, 24)
+        Me.LayoutControlItem9.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem9.TextVisible = False
+        '
+        'SimpleLabelItem5
+        '
+        Me.SimpleLabelItem5.AllowHotTrack = False
+        Me.SimpleLabelItem5.CustomizationFormText = "  Address"
+        Me.SimpleLabelItem5.Location = New System.Drawing.Point(0, 0)
+        Me.SimpleLabelItem5.Name = "SimpleLabelItem5"
+        Me.SimpleLabelItem5.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.SimpleLabelItem5.Size = New System.Drawing.Size(113, 24)
+        Me.SimpleLabelItem5.Text = "Address"
+        Me.SimpleLabelItem5.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
+        Me.SimpleLabelItem5.TextSize = New System.Drawing.Size(48, 16)
+        '
+        'SimpleLabelItem8
+        '
+        Me.SimpleLabelItem8.AllowHotTrack = False
+        Me.SimpleLabelItem8.CustomizationFormText = "  City"
+        Me.SimpleLabelItem8.Location = New System.Drawing.Point(0, 72)
+        Me.SimpleLabelItem8.Name = "SimpleLabelItem8"
+        Me.SimpleLabelItem8.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.SimpleLabelItem8.Size = New System.Drawing.Size(113, 24)
+        Me.SimpleLabelItem8.Text = "City"
+        Me.SimpleLabelItem8.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
+        Me.SimpleLabelItem8.TextSize = New System.Drawing.Size(24, 16)
+        '
+        'SimpleLabelItem9
+        '
+        Me.SimpleLabelItem9.AllowHotTrack = False
+        Me.SimpleLabelItem9.CustomizationFormText = " PinCode"
+        Me.SimpleLabelItem9.Location = New System.Drawing.Point(247, 72)
+        Me.SimpleLabelItem9.Name = "SimpleLabelItem9"
+        Me.SimpleLabelItem9.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.SimpleLabelItem9.Size = New System.Drawing.Size(65, 24)
+        Me.SimpleLabelItem9.Text = "PinCode"
+        Me.SimpleLabelItem9.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
+        Me.SimpleLabelItem9.TextSize = New System.Drawing.Size(50, 16)
+        '
+        'SimpleLabelItem11
+        '
+        Me.SimpleLabelItem11.AllowHotTrack = False
+        Me.SimpleLabelItem11.CustomizationFormText = "  State"
+        Me.SimpleLabelItem11.Location = New System.Drawing.Point(0, 96)
+        Me.SimpleLabelItem11.Name = "SimpleLabelItem11"
+        Me.SimpleLabelItem11.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.SimpleLabelItem11.Size = New System.Drawing.Size(113, 20)
+        Me.SimpleLabelItem11.Text = "State"
+        Me.SimpleLabelItem11.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
+        Me.SimpleLabelItem11.TextSize = New System.Drawing.Size(32, 16)
+        '
+        'EmptySpaceItem2
+        '
+        Me.EmptySpaceItem2.AllowHotTrack = False
+        Me.EmptySpaceItem2.CustomizationFormText = "EmptySpaceItem2"
+        Me.EmptySpaceItem2.Location = New System.Drawing.Point(0, 24)
+        Me.EmptySpaceItem2.Name = "EmptySpaceItem2"
+        Me.EmptySpaceItem2.Size = New System.Drawing.Size(113, 24)
+        Me.EmptySpaceItem2.TextSize = New System.Drawing.Size(0, 0)
+        '
+        'EmptySpaceItem3
+        '
+        Me.EmptySpaceItem3.AllowHotTrack = False
+        Me.EmptySpaceItem3.CustomizationFormText = "EmptySpaceItem3"
+        Me.EmptySpaceItem3.Location = New System.Drawing.Point(0, 48)
+        Me.EmptySpaceItem3.Name = "EmptySpaceItem3"
+        Me.EmptySpaceItem3.Size = New System.Drawing.Size(113, 24)
+        Me.EmptySpaceItem3.TextSize = New System.Drawing.Size(0, 0)
+        '
+        'layitemCountry
+        '
+        Me.layitemCountry.Control = Me.TextEdit1
+        Me.layitemCountry.CustomizationFormText = "layitemCountry"
+        Me.layitemCountry.Location = New System.Drawing.Point(312, 96)
+        Me.layitemCountry.Name = "layitemCountry"
+        Me.layitemCountry.Size = New System.Drawing.Size(95, 30)
+        Me.layitemCountry.TextSize = New System.Drawing.Size(0, 0)
+        Me.layitemCountry.TextVisible = False
+        '
+        'SimpleLabelItem6
+        '
+        Me.SimpleLabelItem6.AllowHotTrack = False
+        Me.SimpleLabelItem6.CustomizationFormText = " Country"
+        Me.SimpleLabelItem6.Location = New System.Drawing.Point(247, 96)
+        Me.SimpleLabelItem6.Name = "SimpleLabelItem6"
+        Me.SimpleLabelItem6.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.SimpleLabelItem6.Size = New System.Drawing.Size(65, 20)
+        Me.SimpleLabelItem6.Text = "Country"
+        Me.SimpleLabelItem6.TextSize = New System.Drawing.Size(48, 16)
+        '
+        'SimpleLabelItem1
+        '
+        Me.SimpleLabelItem1.AllowHotTrack = False
+        Me.SimpleLabelItem1.CustomizationFormText = "  Dp Id"
+        Me.SimpleLabelItem1.Location = New System.Drawing.Point(0, 0)
+        Me.SimpleLabelItem1.Name = "SimpleLabelItem1"
+        Me.SimpleLabelItem1.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.SimpleLabelItem1.Size = New System.Drawing.Size(116, 24)
+        Me.SimpleLabelItem1.Text = "Dp Id"
+        Me.SimpleLabelItem1.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
+        Me.SimpleLabelItem1.TextSize = New System.Drawing.Size(33, 16)
+        '
+        'SimpleLabelItem3
+        '
+        Me.SimpleLabelItem3.AllowHotTrack = False
+        Me.SimpleLabelItem3.CustomizationFormText = "  Sub-Family Name"
+        Me.SimpleLabelItem3.Location = New System.Drawing.Point(0, 72)
+        Me.SimpleLabelItem3.Name = "SimpleLabelItem3"
+        Me.SimpleLabelItem3.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.SimpleLabelItem3.Size = New System.Drawing.Size(116, 24)
+        Me.SimpleLabelItem3.Text = "Family Name"
+        Me.SimpleLabelItem3.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
+        Me.SimpleLabelItem3.TextSize = New System.Drawing.Size(78, 16)
+        '
+        'LayoutControlItem3
+        '
+        Me.LayoutControlItem3.Control = Me.ctxtFamilyName
+        Me.LayoutControlItem3.CustomizationFormText = "LayoutControlItem3"
+        Me.LayoutControlItem3.Location = New System.Drawing.Point(116, 72)
+        Me.LayoutControlItem3.Name = "LayoutControlItem3"
+        Me.LayoutControlItem3.Size = New System.Drawing.Size(301, 24)
+        Me.LayoutControlItem3.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem3.TextVisible = False
+        '
+        'SimpleSeparator1
+        '
+        Me.SimpleSeparator1.AllowHotTrack = False
+        Me.SimpleSeparator1.CustomizationFormText = "SimpleSeparator1"
+        Me.SimpleSeparator1.Location = New System.Drawing.Point(0, 96)
+        Me.SimpleSeparator1.Name = "SimpleSeparator1"
+        Me.SimpleSeparator1.Size = New System.Drawing.Size(417, 2)
+        '
+        'LayoutControlItem4
+        '
+        Me.LayoutControlItem4.Control = Me.leBranch
+        Me.LayoutControlItem4.CustomizationFormText = "LayoutControlItem4"
+        Me.LayoutControlItem4.Location = New System.Drawing.Point(116, 24)
+        Me.LayoutControlItem4.Name = "LayoutControlItem4"
+        Me.LayoutControlItem4.Size = New System.Drawing.Size(301, 24)
+        Me.LayoutControlItem4.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem4.TextVisible = False
+        '
+        'SimpleLabelItem4
+        '
+        Me.SimpleLabelItem4.AllowHotTrack = False
+        Me.SimpleLabelItem4.CustomizationFormText = "  Branch"
+        Me.SimpleLabelItem4.Location = New System.Drawing.Point(0, 24)
+        Me.SimpleLabelItem4.Name = "SimpleLabelItem4"
+        Me.SimpleLabelItem4.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.SimpleLabelItem4.Size = New System.Drawing.Size(116, 24)
+        Me.SimpleLabelItem4.Text = "Branch Name"
+        Me.SimpleLabelItem4.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
+        Me.SimpleLabelItem4.TextSize = New System.Drawing.Size(50, 20)
+        '
+        'SimpleLabelItem2
+        '
+        Me.SimpleLabelItem2.AllowHotTrack = False
+        Me.SimpleLabelItem2.CustomizationFormText = "  Sub-Family Code"
+        Me.SimpleLabelItem2.Location = New System.Drawing.Point(0, 48)
+        Me.SimpleLabelItem2.Name = "SimpleLabelItem2"
+        Me.SimpleLabelItem2.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.SimpleLabelItem2.Size = New System.Drawing.Size(116, 24)
+        Me.SimpleLabelItem2.Text = "Family Code"
+        Me.SimpleLabelItem2.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
+        Me.SimpleLabelItem2.TextSize = New System.Drawing.Size(73, 16)
+        '
+        'grconDPDetails
+        '
+        Me.grconDPDetails.Location = New System.Drawing.Point(595, 60)
+        Me.grconDPDetails.MainView = Me.GridView1
+        Me.grconDPDetails.Name = "grconDPDetails"
+        Me.grconDPDetails.Size = New System.Drawing.Size(252, 228)
+        Me.grconDPDetails.TabIndex = 10
+        Me.grconDPDetails.TabStop = False
+        Me.grconDPDetails.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView1})
+        '
+        'GridView1
+        '
+        Me.GridView1.GridControl = Me.grconDPDetails
+        Me.GridView1.Name = "GridView1"
+        '
+        'LayoutControlItem11
+        '
+        Me.LayoutControlItem11.Control = Me.ctxtCity
+        Me.LayoutControlItem11.CustomizationFormText = "LayoutControlItem11"
+        Me.LayoutControlItem11.Location = New System.Drawing.Point(136, 84)
+        Me.LayoutControlItem11.Name = "LayoutControlItem11"
+        Me.LayoutControlItem11.Size = New System.Drawing.Size(172, 28)
+        Me.LayoutControlItem11.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem11.TextVisible = False
+        '
+        'EmptySpaceItem1
+        '
+        Me.EmptySpaceItem1.AllowHotTrack = False
+        Me.EmptySpaceItem1.Location = New System.Drawing.Point(0, 116)
+        Me.EmptySpaceItem1.Name = "EmptySpaceItem1"
+        Me.EmptySpaceItem1.Size = New System.Drawing.Size(113, 10)
+        Me.EmptySpaceItem1.TextSize = New System.Drawing.Size(0, 0)
+        '
+        'EmptySpaceItem4
+        '
+        Me.EmptySpaceItem4.AllowHotTrack = False
+        Me.EmptySpaceItem4.Location = New System.Drawing.Point(247, 116)
+        Me.EmptySpaceItem4.Name = "EmptySpaceItem4"
+        Me.EmptySpaceItem4.Size = New System.Drawing.Size(65, 10)
+        Me.EmptySpaceItem4.TextSize = New System.Drawing.Size(0, 0)
+        '
+        'FrmCDSLFamilymaster
+        '
+        Me.Appearance.Options.UseFont = True
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(616, 462)
+        Me.MaximumSize = New System.Drawing.Size(882, 585)
+        Me.Name = "FrmCDSLFamilymaster"
+        Me.Text = "CDSL Family Master"
+        CType(Me.StyleController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.MainPanel, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.MainPanel.ResumeLayout(False)
+        CType(Me.grConAllData, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.moDataTable, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayCtrlZonal, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.LayCtrlZonal.ResumeLayout(False)
+        CType(Me.leBranch.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TextEdit1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grConFirmDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grVwFirmDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepChkSelect, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ntxtPinCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAdd3.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtState.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtCity.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAdd2.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAdd1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtFamilyName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtFamilyCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkCboEditFirmNo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imageCollection1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayCtrlRootGrp, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TabbedControlGroup1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.layitemCity, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.layitemState, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EmptySpaceItem2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EmptySpaceItem3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.layitemCountry, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleSeparator1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grconDPDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EmptySpaceItem4, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class

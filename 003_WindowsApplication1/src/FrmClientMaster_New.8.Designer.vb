@@ -1,0 +1,51 @@
+Partial Class FrmClientMaster_New
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents repolecdslholderCity As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderState As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderPan As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents repolecdslholderEmail As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderDob As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repolecdslholderISD As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderPhone As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderUID As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repocdslholderuidverification As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomdriving As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenompassport As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomNo As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomchperadd As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomchcorradd As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomdelete As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomsetup As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repolenompanbut As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents repolenomcdslincap As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomguarNo As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarchperadd As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomguarchcorradd As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomguardelete As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldguardob As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repoleldsameasperadd As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldsameascoradd As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldguarddelete As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldnomdelete As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldnomidproof As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repoleldnomproofnumber As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldnomprefix As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguarprefix As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldnomtel2 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldnomtel3 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguartel2 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguartel3 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldnomvid As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguarvid As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguarsameasperadd As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldguarsameascoradd As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldnomrelid As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguarrelid As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldnomstate As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repoleldguarstate As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repoleldnomdob As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repoleldnomrelation As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repoleldnomminor As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleCDSLHUFCOrelation As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+End Class

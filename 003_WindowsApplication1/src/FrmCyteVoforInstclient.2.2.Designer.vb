@@ -1,0 +1,4 @@
+Partial Class FrmCyteVoforInstclient
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmDailyDataVerify
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

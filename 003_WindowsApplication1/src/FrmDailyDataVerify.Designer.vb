@@ -1,0 +1,50 @@
+Partial Class FrmDailyDataVerify
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents pnlTop As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pnlMain As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents gbDateCriteria As System.Windows.Forms.GroupBox
+    Friend WithEvents dtxtDateTo As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtxtDatefrom As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblDateTo As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDateFrom As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents CboExport As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboStyleFormats As DevExpress.XtraEditors.ComboBoxEdit
+    Private WithEvents imageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents chkcboOwnCode As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboViewmode As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents category As DevExpress.XtraVerticalGrid.Rows.CategoryRow
+    Friend WithEvents imgAuditLdBankDetailsEdit As DevExpress.Utils.ImageCollection
+    Friend WithEvents pnlCmd As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdPrint As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdExport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pnlRight As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SplitterControl1 As DevExpress.XtraEditors.SplitterControl
+    Friend WithEvents pnlLeft As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents VgrConDataVerify1 As DevExpress.XtraVerticalGrid.VGridControl
+    Friend WithEvents RepChkSelect As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents selectRow As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents primaryRow As DevExpress.XtraVerticalGrid.Rows.CategoryRow
+    Friend WithEvents rwOwnCode As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwTerminalId As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwFirmNumber As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents mainRow As DevExpress.XtraVerticalGrid.Rows.CategoryRow
+    Friend WithEvents rwFirstName As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwMiddleName As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwLastname As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwFatherName As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwStdIsdCode As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwMobileNo As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwResidenceNo As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwFaxNo As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwPanNo As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwEmailId As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rwDOB As DevExpress.XtraVerticalGrid.Rows.EditorRow
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmDalvezoImporting
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

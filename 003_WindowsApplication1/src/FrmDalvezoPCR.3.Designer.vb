@@ -1,0 +1,4 @@
+Partial Class FrmDalvezoPCR
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class FrmKRADetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn12 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn13 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn14 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn15 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn16 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn17 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn18 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn19 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn20 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents LabelControl138 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem274 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents ChkSameasCorr As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem275 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem4 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents leKraAddnlUpdateType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem276 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LabelControl139 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem277 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem3 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents lefhkraipvflag As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents XtraTabPage5 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents LayoutControl6 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroup39 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup40 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup41 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup42 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lekraAcHolderTypeFlag As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem43 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leIdentificationType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leCountryofIncorporation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem278 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem279 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtshDeclarationplace As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leshRiskCategory As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshTINIssuingCountry As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshPermanentAddressType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshFatherSpousePrefix As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshFatherSpouseFlag As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtshIPVEMPCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshTaxIdNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshGenmothername As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshIPVBranch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leshCorrAddressType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshAcTypeCentralKyc As DevExpress.XtraEditors.LookUpEdit
+End Class

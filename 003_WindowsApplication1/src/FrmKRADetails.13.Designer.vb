@@ -1,0 +1,50 @@
+Partial Class FrmKRADetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents leshCountryofResidence As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshAcHolderType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshIdentificationType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshCountryofIncorporation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshkraAcHolderTypeFlag As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtDeclarationplace As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leRiskCategory As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lePermanentAddressType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leTINIssuingCountry As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leCorrAddressType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leAcTypeCentralKyc As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtIPVEMPCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtTaxIdNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leCountryofResidence As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leAcHolderType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtIPVBranch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem280 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem281 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem282 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem283 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem284 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem286 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem287 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem289 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem290 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem291 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem285 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem292 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem293 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem294 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem295 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem296 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem297 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem298 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem299 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem300 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem301 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem302 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem303 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem304 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem305 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem306 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem308 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem309 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem737 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lethFatherSpouseFlag As DevExpress.XtraEditors.LookUpEdit
+End Class

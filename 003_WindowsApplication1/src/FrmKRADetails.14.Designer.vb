@@ -1,0 +1,50 @@
+Partial Class FrmKRADetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ctxtthkrafathername As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtthDeclarationplace As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lethRiskCategory As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lethFatherSpousePrefix As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lethTINIssuingCountry As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtthIPVEMPCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtthTaxIdNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtthIPVBranch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lethPermanentAddressType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lethCorrAddressType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lethAcTypeCentralKyc As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lethCountryofResidence As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lethAcHolderType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lethIdentificationType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lethCountryofIncorporation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lethkraAcHolderTypeFlag As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem311 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem312 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem313 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem314 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem315 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem317 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem318 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem319 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem321 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem322 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem323 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem325 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem326 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem328 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem329 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem316 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem330 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpkycDeclarationDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LayoutControlItem288 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpthkycDeclarationDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpshkycDeclarationDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LayoutControlItem307 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem327 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtthGenmothername As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem320 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leshkragender As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshkradocsubproof As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshkrapoliticalconn As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshkramaritalstatus As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshkraannualincome As DevExpress.XtraEditors.LookUpEdit
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmKRADetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents LayoutControlItem16 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem38 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup12 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem17 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem39 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup13 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem40 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem41 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem42 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup14 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem45 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem46 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem47 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem48 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem44 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents XtraTabPage2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents LayoutControl3 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents leshkrapanattached As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtshkrafax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshkraotheroccup As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leshkraresstatus As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshkraoccupation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ntxtshkranetworth As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshkrapfrrefid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshkracorrrefid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leshkranationality As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshkrapfraddproof As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshkracorraddproof As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlGroup16 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup17 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem49 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem56 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup18 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem51 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem57 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup19 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem52 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup20 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem54 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem58 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup21 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem53 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup22 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem55 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem59 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem62 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents XtraTabPage3 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage4 As DevExpress.XtraTab.XtraTabPage
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmLDCTCLTerminal
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmLDCompanyMaster
+    Inherits WindowsApplication1.FrmLdBase
+
+End Class

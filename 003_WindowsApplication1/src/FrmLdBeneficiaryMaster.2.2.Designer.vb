@@ -1,0 +1,5 @@
+Partial Class FrmLdBeneficiaryMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+    Implements IMenuDetails
+
+End Class

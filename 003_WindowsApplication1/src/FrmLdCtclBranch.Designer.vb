@@ -1,0 +1,569 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmLdCtclBranch
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmLdCtclBranch))
+        Me.LayoutControl1 = New DevExpress.XtraLayout.LayoutControl()
+        Me.ctxtctclbranch = New DevExpress.XtraEditors.TextEdit()
+        Me.grConCtclBranch = New DevExpress.XtraGrid.GridControl()
+        Me.grvwCtclBranch = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.grConFirm = New DevExpress.XtraGrid.GridControl()
+        Me.grvwFirmDetails = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.GridColumn1 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RepositoryItemCheckEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
+        Me.GridColumn2 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn3 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RepositoryItemCheckEdit2 = New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
+        Me.ctxtAdminGroupCode = New DevExpress.XtraEditors.TextEdit()
+        Me.brMainMenu = New DevExpress.XtraBars.BarManager(Me.components)
+        Me.Bar1 = New DevExpress.XtraBars.Bar()
+        Me.barDockControlTop = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlBottom = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlLeft = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlRight = New DevExpress.XtraBars.BarDockControl()
+        Me.ImageCollectionNew = New DevExpress.Utils.ImageCollection(Me.components)
+        Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.LayoutControlGroup2 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.LayoutControlGroup3 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.lblCtclBranch = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.EmptySpaceItem1 = New DevExpress.XtraLayout.EmptySpaceItem()
+        Me.lblAdminGrCode = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlGroup4 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem2 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.stccTextController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.StyleController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.imgcollection = New DevExpress.Utils.ImageCollection(Me.components)
+        CType(Me.LayoutControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.LayoutControl1.SuspendLayout()
+        CType(Me.ctxtctclbranch.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grConCtclBranch, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grvwCtclBranch, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grConFirm, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grvwFirmDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCheckEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCheckEdit2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAdminGroupCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.brMainMenu, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ImageCollectionNew, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.lblCtclBranch, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.lblAdminGrCode, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.stccTextController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.StyleController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imgcollection, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'LayoutControl1
+        '
+        Me.LayoutControl1.Appearance.Control.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControl1.Appearance.Control.ForeColor = System.Drawing.Color.Black
+        Me.LayoutControl1.Appearance.Control.Options.UseFont = True
+        Me.LayoutControl1.Appearance.Control.Options.UseForeColor = True
+        Me.LayoutControl1.Appearance.ControlDisabled.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControl1.Appearance.ControlDisabled.ForeColor = System.Drawing.Color.Black
+        Me.LayoutControl1.Appearance.ControlDisabled.Options.UseFont = True
+        Me.LayoutControl1.Appearance.ControlDisabled.Options.UseForeColor = True
+        Me.LayoutControl1.Appearance.DisabledLayoutItem.ForeColor = System.Drawing.Color.Black
+        Me.LayoutControl1.Appearance.DisabledLayoutItem.Options.UseForeColor = True
+        Me.LayoutControl1.Controls.Add(Me.ctxtctclbranch)
+        Me.LayoutControl1.Controls.Add(Me.grConCtclBranch)
+        Me.LayoutControl1.Controls.Add(Me.grConFirm)
+        Me.LayoutControl1.Controls.Add(Me.ctxtAdminGroupCode)
+        Me.LayoutControl1.Location = New System.Drawing.Point(0, 24)
+        Me.LayoutControl1.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.LayoutControl1.Name = "LayoutControl1"
+        Me.LayoutControl1.Padding = New System.Windows.Forms.Padding(5)
+        Me.LayoutControl1.Root = Me.LayoutControlGroup1
+        Me.LayoutControl1.Size = New System.Drawing.Size(489, 212)
+        Me.LayoutControl1.TabIndex = 0
+        Me.LayoutControl1.Text = "LayoutControl1"
+        '
+        'ctxtctclbranch
+        '
+        Me.ctxtctclbranch.Enabled = False
+        Me.ctxtctclbranch.EnterMoveNextControl = True
+        Me.ctxtctclbranch.Location = New System.Drawing.Point(160, 14)
+        Me.ctxtctclbranch.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.ctxtctclbranch.Name = "ctxtctclbranch"
+        Me.ctxtctclbranch.Properties.Appearance.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtctclbranch.Properties.Appearance.ForeColor = System.Drawing.Color.Blue
+        Me.ctxtctclbranch.Properties.Appearance.Options.UseFont = True
+        Me.ctxtctclbranch.Properties.Appearance.Options.UseForeColor = True
+        Me.ctxtctclbranch.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtctclbranch.Properties.Tag = "B1"
+        Me.ctxtctclbranch.Size = New System.Drawing.Size(117, 20)
+        Me.ctxtctclbranch.StyleController = Me.LayoutControl1
+        Me.ctxtctclbranch.TabIndex = 0
+        '
+        'grConCtclBranch
+        '
+        Me.grConCtclBranch.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.grConCtclBranch.Location = New System.Drawing.Point(198, 91)
+        Me.grConCtclBranch.MainView = Me.grvwCtclBranch
+        Me.grConCtclBranch.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.grConCtclBranch.Name = "grConCtclBranch"
+        Me.grConCtclBranch.Size = New System.Drawing.Size(277, 107)
+        Me.grConCtclBranch.TabIndex = 24
+        Me.grConCtclBranch.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grvwCtclBranch})
+        '
+        'grvwCtclBranch
+        '
+        Me.grvwCtclBranch.DetailHeight = 284
+        Me.grvwCtclBranch.GridControl = Me.grConCtclBranch
+        Me.grvwCtclBranch.Name = "grvwCtclBranch"
+        Me.grvwCtclBranch.OptionsBehavior.AllowAddRows = DevExpress.Utils.DefaultBoolean.[False]
+        Me.grvwCtclBranch.OptionsBehavior.AllowDeleteRows = DevExpress.Utils.DefaultBoolean.[False]
+        Me.grvwCtclBranch.OptionsBehavior.Editable = False
+        Me.grvwCtclBranch.OptionsBehavior.ReadOnly = True
+        Me.grvwCtclBranch.OptionsView.ColumnAutoWidth = False
+        Me.grvwCtclBranch.OptionsView.ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
+        Me.grvwCtclBranch.OptionsView.ShowGroupPanel = False
+        '
+        'grConFirm
+        '
+        Me.grConFirm.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.grConFirm.Location = New System.Drawing.Point(14, 91)
+        Me.grConFirm.MainView = Me.grvwFirmDetails
+        Me.grConFirm.Name = "grConFirm"
+        Me.grConFirm.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemCheckEdit1, Me.RepositoryItemCheckEdit2})
+        Me.grConFirm.Size = New System.Drawing.Size(180, 107)
+        Me.grConFirm.TabIndex = 24
+        Me.grConFirm.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grvwFirmDetails})
+        '
+        'grvwFirmDetails
+        '
+        Me.grvwFirmDetails.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.GridColumn1, Me.GridColumn2, Me.GridColumn3})
+        Me.grvwFirmDetails.DetailHeight = 284
+        Me.grvwFirmDetails.GridControl = Me.grConFirm
+        Me.grvwFirmDetails.Name = "grvwFirmDetails"
+        Me.grvwFirmDetails.OptionsBehavior.AllowAddRows = DevExpress.Utils.DefaultBoolean.[False]
+        Me.grvwFirmDetails.OptionsBehavior.AllowDeleteRows = DevExpress.Utils.DefaultBoolean.[False]
+        Me.grvwFirmDetails.OptionsBehavior.Editable = False
+        Me.grvwFirmDetails.OptionsDetail.AutoZoomDetail = True
+        Me.grvwFirmDetails.OptionsView.ColumnAutoWidth = False
+        Me.grvwFirmDetails.OptionsView.ShowAutoFilterRow = True
+        Me.grvwFirmDetails.OptionsView.ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
+        Me.grvwFirmDetails.OptionsView.ShowGroupPanel = False
+        '
+        'GridColumn1
+        '
+        Me.GridColumn1.AppearanceCell.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridColumn1.AppearanceCell.Options.UseFont = True
+        Me.GridColumn1.AppearanceHeader.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridColumn1.AppearanceHeader.Options.UseFont = True
+        Me.GridColumn1.Caption = "Select"
+        Me.GridColumn1.ColumnEdit = Me.RepositoryItemCheckEdit1
+        Me.GridColumn1.FieldName = "CHARONPA"
+        Me.GridColumn1.MinWidth = 17
+        Me.GridColumn1.Name = "grdcFirmSelect"
+        Me.GridColumn1.Visible = True
+        Me.GridColumn1.VisibleIndex = 0
+        Me.GridColumn1.Width = 43
+        '
+        'RepositoryItemCheckEdit1
+        '
+        Me.RepositoryItemCheckEdit1.AutoHeight = False
+        Me.RepositoryItemCheckEdit1.Caption = "Check"
+        Me.RepositoryItemCheckEdit1.Name = "RepositoryItemCheckEdit1"
+        '
+        'GridColumn2
+        '
+        Me.GridColumn2.AppearanceCell.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridColumn2.AppearanceCell.Options.UseFont = True
+        Me.GridColumn2.AppearanceHeader.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridColumn2.AppearanceHeader.Options.UseFont = True
+        Me.GridColumn2.Caption = "Firm Name"
+        Me.GridColumn2.FieldName = "CVORNM"
+        Me.GridColumn2.MinWidth = 17
+        Me.GridColumn2.Name = "grdcFirmName"
+        Me.GridColumn2.OptionsColumn.AllowEdit = False
+        Me.GridColumn2.Visible = True
+        Me.GridColumn2.VisibleIndex = 1
+        Me.GridColumn2.Width = 90
+        '
+        'GridColumn3
+        '
+        Me.GridColumn3.Caption = "CHARPRIM"
+        Me.GridColumn3.FieldName = "CHARPRIM"
+        Me.GridColumn3.MinWidth = 17
+        Me.GridColumn3.Name = "grdcFirmcharprim"
+        Me.GridColumn3.Width = 64
+        '
+        'RepositoryItemCheckEdit2
+        '
+        Me.RepositoryItemCheckEdit2.AutoHeight = False
+        Me.RepositoryItemCheckEdit2.Caption = "Check"
+        Me.RepositoryItemCheckEdit2.Name = "RepositoryItemCheckEdit2"
+        '
+        'ctxtAdminGroupCode
+        '
+        Me.ctxtAdminGroupCode.EnterMoveNextControl = True
+        Me.ctxtAdminGroupCode.Location = New System.Drawing.Point(159, 38)
+        Me.ctxtAdminGroupCode.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.ctxtAdminGroupCode.MenuManager = Me.brMainMenu
+        Me.ctxtAdminGroupCode.Name = "ctxtAdminGroupCode"
+        Me.ctxtAdminGroupCode.Properties.Appearance.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Bold)
+        Me.ctxtAdminGroupCode.Properties.Appearance.ForeColor = System.Drawing.Color.Blue
+        Me.ctxtAdminGroupCode.Properties.Appearance.Options.UseFont = True
+        Me.ctxtAdminGroupCode.Properties.Appearance.Options.UseForeColor = True
+        Me.ctxtAdminGroupCode.Size = New System.Drawing.Size(118, 18)
+        Me.ctxtAdminGroupCode.StyleController = Me.LayoutControl1
+        Me.ctxtAdminGroupCode.TabIndex = 25
+        '
+        'brMainMenu
+        '
+        Me.brMainMenu.AllowCustomization = False
+        Me.brMainMenu.AllowQuickCustomization = False
+        Me.brMainMenu.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.Bar1})
+        Me.brMainMenu.DockControls.Add(Me.barDockControlTop)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlBottom)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlLeft)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlRight)
+        Me.brMainMenu.Form = Me
+        Me.brMainMenu.HideBarsWhenMerging = False
+        Me.brMainMenu.Images = Me.ImageCollectionNew
+        '
+        'Bar1
+        '
+        Me.Bar1.BarAppearance.Normal.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Bar1.BarAppearance.Normal.Options.UseFont = True
+        Me.Bar1.BarName = "Tools"
+        Me.Bar1.DockCol = 0
+        Me.Bar1.DockRow = 0
+        Me.Bar1.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
+        Me.Bar1.Text = "Tools"
+        '
+        'barDockControlTop
+        '
+        Me.barDockControlTop.CausesValidation = False
+        Me.barDockControlTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barDockControlTop.Location = New System.Drawing.Point(0, 0)
+        Me.barDockControlTop.Manager = Me.brMainMenu
+        Me.barDockControlTop.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlTop.Size = New System.Drawing.Size(483, 20)
+        '
+        'barDockControlBottom
+        '
+        Me.barDockControlBottom.CausesValidation = False
+        Me.barDockControlBottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barDockControlBottom.Location = New System.Drawing.Point(0, 232)
+        Me.barDockControlBottom.Manager = Me.brMainMenu
+        Me.barDockControlBottom.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlBottom.Size = New System.Drawing.Size(483, 0)
+        '
+        'barDockControlLeft
+        '
+        Me.barDockControlLeft.CausesValidation = False
+        Me.barDockControlLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me.barDockControlLeft.Location = New System.Drawing.Point(0, 20)
+        Me.barDockControlLeft.Manager = Me.brMainMenu
+        Me.barDockControlLeft.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlLeft.Size = New System.Drawing.Size(0, 212)
+        '
+        'barDockControlRight
+        '
+        Me.barDockControlRight.CausesValidation = False
+        Me.barDockControlRight.Dock = System.Windows.Forms.DockStyle.Right
+        Me.barDockControlRight.Location = New System.Drawing.Point(483, 20)
+        Me.barDockControlRight.Manager = Me.brMainMenu
+        Me.barDockControlRight.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlRight.Size = New System.Drawing.Size(0, 212)
+        '
+        'ImageCollectionNew
+        '
+        Me.ImageCollectionNew.ImageStream = CType(resources.GetObject("ImageCollectionNew.ImageStream"), DevExpress.Utils.ImageCollectionStreamer)
+        Me.ImageCollectionNew.Images.SetKeyName(0, "New_Document_16x16.png")
+        Me.ImageCollectionNew.Images.SetKeyName(1, "icon-search-4-xxl.png")
+        Me.ImageCollectionNew.Images.SetKeyName(2, "Save_16x16.png")
+        Me.ImageCollectionNew.Images.SetKeyName(3, "Reset_16x16.png")
+        Me.ImageCollectionNew.Images.SetKeyName(4, "Delete_16x16.png")
+        Me.ImageCollectionNew.Images.SetKeyName(5, "icon-close-3-xxl.png")
+        Me.ImageCollectionNew.Images.SetKeyName(6, "icons8-help-16.png")
+        Me.ImageCollectionNew.InsertGalleryImage("usa_16x16.gif", "images/flagsrepository/usa_16x16.gif", DevExpress.Images.ImageResourceCache.Default.GetImage("images/flagsrepository/usa_16x16.gif"), 7)
+        Me.ImageCollectionNew.Images.SetKeyName(7, "usa_16x16.gif")
+        Me.ImageCollectionNew.Images.SetKeyName(8, "icon-reset-1-xxl.png")
+        Me.ImageCollectionNew.InsertGalleryImage("information_32x32.png", "office2013/actions/information_32x32.png", DevExpress.Images.ImageResourceCache.Default.GetImage("office2013/actions/information_32x32.png"), 9)
+        Me.ImageCollectionNew.Images.SetKeyName(9, "information_32x32.png")
+        Me.ImageCollectionNew.InsertGalleryImage("doc_16x16.png", "images/xaf/templatelayouticons/doc_16x16.png", DevExpress.Images.ImageResourceCache.Default.GetImage("images/xaf/templatelayouticons/doc_16x16.png"), 10)
+        Me.ImageCollectionNew.Images.SetKeyName(10, "doc_16x16.png")
+        '
+        'LayoutControlGroup1
+        '
+        Me.LayoutControlGroup1.CustomizationFormText = "LayoutControlGroup1"
+        Me.LayoutControlGroup1.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
+        Me.LayoutControlGroup1.GroupBordersVisible = False
+        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlGroup2})
+        Me.LayoutControlGroup1.Name = "Root"
+        Me.LayoutControlGroup1.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup1.Size = New System.Drawing.Size(489, 212)
+        Me.LayoutControlGroup1.TextVisible = False
+        '
+        'LayoutControlGroup2
+        '
+        Me.LayoutControlGroup2.AppearanceGroup.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlGroup2.AppearanceGroup.Options.UseFont = True
+        Me.LayoutControlGroup2.AppearanceItemCaption.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
+        Me.LayoutControlGroup2.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlGroup2.CustomizationFormText = "LayoutControlGroup2"
+        Me.LayoutControlGroup2.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlGroup3, Me.LayoutControlGroup4})
+        Me.LayoutControlGroup2.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlGroup2.Name = "LayoutControlGroup2"
+        Me.LayoutControlGroup2.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup2.Size = New System.Drawing.Size(485, 208)
+        Me.LayoutControlGroup2.TextVisible = False
+        '
+        'LayoutControlGroup3
+        '
+        Me.LayoutControlGroup3.CustomizationFormText = "LayoutControlGroup3"
+        Me.LayoutControlGroup3.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.lblCtclBranch, Me.EmptySpaceItem1, Me.lblAdminGrCode})
+        Me.LayoutControlGroup3.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlGroup3.Name = "LayoutControlGroup3"
+        Me.LayoutControlGroup3.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup3.Size = New System.Drawing.Size(475, 58)
+        Me.LayoutControlGroup3.TextVisible = False
+        '
+        'lblCtclBranch
+        '
+        Me.lblCtclBranch.AppearanceItemCaption.ForeColor = System.Drawing.Color.Black
+        Me.lblCtclBranch.AppearanceItemCaption.Options.UseForeColor = True
+        Me.lblCtclBranch.Control = Me.ctxtctclbranch
+        Me.lblCtclBranch.CustomizationFormText = "Contractor Branch"
+        Me.lblCtclBranch.Location = New System.Drawing.Point(0, 0)
+        Me.lblCtclBranch.Name = "lblCtclBranch"
+        Me.lblCtclBranch.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.lblCtclBranch.Size = New System.Drawing.Size(267, 24)
+        Me.lblCtclBranch.Text = "Contractor Branch"
+        Me.lblCtclBranch.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
+        Me.lblCtclBranch.TextSize = New System.Drawing.Size(78, 16)
+        Me.lblCtclBranch.TextToControlDistance = 60
+        '
+        'EmptySpaceItem1
+        '
+        Me.EmptySpaceItem1.AllowHotTrack = False
+        Me.EmptySpaceItem1.CustomizationFormText = "EmptySpaceItem1"
+        Me.EmptySpaceItem1.Location = New System.Drawing.Point(267, 0)
+        Me.EmptySpaceItem1.Name = "EmptySpaceItem1"
+        Me.EmptySpaceItem1.Size = New System.Drawing.Size(198, 48)
+        Me.EmptySpaceItem1.TextSize = New System.Drawing.Size(0, 0)
+        '
+        'lblAdminGrCode
+        '
+        Me.lblAdminGrCode.AppearanceItemCaption.ForeColor = System.Drawing.Color.Black
+        Me.lblAdminGrCode.AppearanceItemCaption.Options.UseForeColor = True
+        Me.lblAdminGrCode.Control = Me.ctxtAdminGroupCode
+        Me.lblAdminGrCode.Location = New System.Drawing.Point(0, 24)
+        Me.lblAdminGrCode.MaxSize = New System.Drawing.Size(0, 24)
+        Me.lblAdminGrCode.MinSize = New System.Drawing.Size(199, 24)
+        Me.lblAdminGrCode.Name = "lblAdminGrCode"
+        Me.lblAdminGrCode.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.lblAdminGrCode.Size = New System.Drawing.Size(267, 24)
+        Me.lblAdminGrCode.SizeConstraintsType = DevExpress.XtraLayout.SizeConstraintsType.Custom
+        Me.lblAdminGrCode.Text = "Admin Group Code"
+        Me.lblAdminGrCode.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
+        Me.lblAdminGrCode.TextSize = New System.Drawing.Size(132, 16)
+        Me.lblAdminGrCode.TextToControlDistance = 5
+        '
+        'LayoutControlGroup4
+        '
+        Me.LayoutControlGroup4.CustomizationFormText = "LayoutControlGroup4"
+        Me.LayoutControlGroup4.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem1, Me.LayoutControlItem2})
+        Me.LayoutControlGroup4.Location = New System.Drawing.Point(0, 58)
+        Me.LayoutControlGroup4.Name = "LayoutControlGroup4"
+        Me.LayoutControlGroup4.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup4.Size = New System.Drawing.Size(475, 140)
+        Me.LayoutControlGroup4.TextVisible = False
+        '
+        'LayoutControlItem1
+        '
+        Me.LayoutControlItem1.Control = Me.grConFirm
+        Me.LayoutControlItem1.CustomizationFormText = "Firm Details"
+        Me.LayoutControlItem1.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlItem1.MinSize = New System.Drawing.Size(101, 35)
+        Me.LayoutControlItem1.Name = "LayoutControlItem1"
+        Me.LayoutControlItem1.Size = New System.Drawing.Size(184, 130)
+        Me.LayoutControlItem1.SizeConstraintsType = DevExpress.XtraLayout.SizeConstraintsType.Custom
+        Me.LayoutControlItem1.Text = "Available Firms"
+        Me.LayoutControlItem1.TextLocation = DevExpress.Utils.Locations.Top
+        Me.LayoutControlItem1.TextSize = New System.Drawing.Size(132, 16)
+        '
+        'LayoutControlItem2
+        '
+        Me.LayoutControlItem2.Control = Me.grConCtclBranch
+        Me.LayoutControlItem2.CustomizationFormText = "Contractor Branch Details"
+        Me.LayoutControlItem2.Location = New System.Drawing.Point(184, 0)
+        Me.LayoutControlItem2.MinSize = New System.Drawing.Size(101, 35)
+        Me.LayoutControlItem2.Name = "LayoutControlItem2"
+        Me.LayoutControlItem2.Size = New System.Drawing.Size(281, 130)
+        Me.LayoutControlItem2.SizeConstraintsType = DevExpress.XtraLayout.SizeConstraintsType.Custom
+        Me.LayoutControlItem2.Text = "Configured Contractor Branches"
+        Me.LayoutControlItem2.TextLocation = DevExpress.Utils.Locations.Top
+        Me.LayoutControlItem2.TextSize = New System.Drawing.Size(132, 16)
+        '
+        'stccTextController
+        '
+        Me.stccTextController.Appearance.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.stccTextController.Appearance.Options.UseFont = True
+        Me.stccTextController.Appearance.Options.UseForeColor = True
+        Me.stccTextController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.stccTextController.AppearanceDisabled.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceDisabled.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceDisabled.Options.UseBackColor = True
+        Me.stccTextController.AppearanceDisabled.Options.UseFont = True
+        Me.stccTextController.AppearanceDisabled.Options.UseForeColor = True
+        Me.stccTextController.AppearanceDropDown.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceDropDown.Options.UseFont = True
+        Me.stccTextController.AppearanceDropDownHeader.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.stccTextController.AppearanceFocused.BackColor = System.Drawing.Color.Gold
+        Me.stccTextController.AppearanceFocused.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceFocused.ForeColor = System.Drawing.Color.Black
+        Me.stccTextController.AppearanceFocused.Options.UseBackColor = True
+        Me.stccTextController.AppearanceFocused.Options.UseFont = True
+        Me.stccTextController.AppearanceFocused.Options.UseForeColor = True
+        Me.stccTextController.AppearanceReadOnly.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceReadOnly.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceReadOnly.Options.UseFont = True
+        Me.stccTextController.AppearanceReadOnly.Options.UseForeColor = True
+        '
+        'StyleController
+        '
+        Me.StyleController.Appearance.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!)
+        Me.StyleController.Appearance.Options.UseFont = True
+        Me.StyleController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.StyleController.AppearanceDisabled.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceDisabled.ForeColor = System.Drawing.Color.Blue
+        Me.StyleController.AppearanceDisabled.Options.UseBackColor = True
+        Me.StyleController.AppearanceDisabled.Options.UseFont = True
+        Me.StyleController.AppearanceDisabled.Options.UseForeColor = True
+        Me.StyleController.AppearanceDropDown.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceDropDown.Options.UseFont = True
+        Me.StyleController.AppearanceDropDownHeader.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.StyleController.AppearanceFocused.BackColor = System.Drawing.Color.Gold
+        Me.StyleController.AppearanceFocused.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceFocused.Options.UseBackColor = True
+        Me.StyleController.AppearanceFocused.Options.UseFont = True
+        Me.StyleController.AppearanceReadOnly.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceReadOnly.ForeColor = System.Drawing.Color.Black
+        Me.StyleController.AppearanceReadOnly.Options.UseFont = True
+        Me.StyleController.AppearanceReadOnly.Options.UseForeColor = True
+        '
+        'imgcollection
+        '
+        Me.imgcollection.ImageStream = CType(resources.GetObject("imgcollection.ImageStream"), DevExpress.Utils.ImageCollectionStreamer)
+        Me.imgcollection.Images.SetKeyName(0, "NewDoc.png")
+        Me.imgcollection.Images.SetKeyName(1, "Edit2.png")
+        Me.imgcollection.Images.SetKeyName(2, "Delete2.png")
+        Me.imgcollection.Images.SetKeyName(3, "Save.png")
+        Me.imgcollection.Images.SetKeyName(4, "Ok.png")
+        Me.imgcollection.Images.SetKeyName(5, "Cancel.png")
+        Me.imgcollection.Images.SetKeyName(6, "Close.png")
+        Me.imgcollection.Images.SetKeyName(7, "Search.png")
+        Me.imgcollection.Images.SetKeyName(8, "Reset.png")
+        Me.imgcollection.Images.SetKeyName(9, "Help2.png")
+        Me.imgcollection.Images.SetKeyName(10, "Help.png")
+        '
+        'FrmLdCtclBranch
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(483, 232)
+        Me.Controls.Add(Me.LayoutControl1)
+        Me.Controls.Add(Me.barDockControlLeft)
+        Me.Controls.Add(Me.barDockControlRight)
+        Me.Controls.Add(Me.barDockControlBottom)
+        Me.Controls.Add(Me.barDockControlTop)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.Name = "FrmLdCtclBranch"
+        Me.Text = "Contractor Branch"
+        CType(Me.LayoutControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.LayoutControl1.ResumeLayout(False)
+        CType(Me.ctxtctclbranch.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grConCtclBranch, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grvwCtclBranch, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grConFirm, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grvwFirmDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCheckEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCheckEdit2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAdminGroupCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.brMainMenu, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ImageCollectionNew, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.lblCtclBranch, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.lblAdminGrCode, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.stccTextController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.StyleController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgcollection, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtctclbranch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblCtclBranch As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents StyleController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents grConCtclBranch As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwCtclBranch As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grConFirm As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCheckEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents imgcollection As DevExpress.Utils.ImageCollection
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup4 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+
+    Friend WithEvents ctxtAdminGroupCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblAdminGrCode As DevExpress.XtraLayout.LayoutControlItem
+
+End Class

@@ -1,0 +1,530 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmLdIpAndBranchMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmLdIpAndBranchMaster))
+        Me.LayoutControl1 = New DevExpress.XtraLayout.LayoutControl()
+        Me.grconipbranch = New DevExpress.XtraGrid.GridControl()
+        Me.grvwipbranch = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.CtxtBranchCode = New DevExpress.XtraEditors.TextEdit()
+        Me.stccTextController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.ctxtipAddress = New DevExpress.XtraEditors.TextEdit()
+        Me.grConFirm = New DevExpress.XtraGrid.GridControl()
+        Me.grvwFirmDetails = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.GridColumn1 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RepositoryItemCheckEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
+        Me.GridColumn2 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn3 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RepositoryItemCheckEdit2 = New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
+        Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.EmptySpaceItem1 = New DevExpress.XtraLayout.EmptySpaceItem()
+        Me.LayoutControlGroup2 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.lblBranchCode = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.lblIpAddress = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlGroup3 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem2 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.stccLabelController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.brMainMenu = New DevExpress.XtraBars.BarManager(Me.components)
+        Me.Bar1 = New DevExpress.XtraBars.Bar()
+        Me.barDockControlTop = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlBottom = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlLeft = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlRight = New DevExpress.XtraBars.BarDockControl()
+        Me.ImageCollectionNew = New DevExpress.Utils.ImageCollection(Me.components)
+        Me.imgcollection = New DevExpress.Utils.ImageCollection(Me.components)
+        CType(Me.LayoutControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.LayoutControl1.SuspendLayout()
+        CType(Me.grconipbranch, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grvwipbranch, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.CtxtBranchCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.stccTextController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtipAddress.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grConFirm, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grvwFirmDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCheckEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCheckEdit2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.lblBranchCode, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.lblIpAddress, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.stccLabelController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.brMainMenu, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ImageCollectionNew, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imgcollection, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'LayoutControl1
+        '
+        Me.LayoutControl1.Appearance.Control.ForeColor = System.Drawing.Color.Black
+        Me.LayoutControl1.Appearance.Control.Options.UseForeColor = True
+        Me.LayoutControl1.Appearance.ControlDisabled.ForeColor = System.Drawing.Color.Black
+        Me.LayoutControl1.Appearance.ControlDisabled.Options.UseForeColor = True
+        Me.LayoutControl1.Appearance.DisabledLayoutItem.ForeColor = System.Drawing.Color.Black
+        Me.LayoutControl1.Appearance.DisabledLayoutItem.Options.UseForeColor = True
+        Me.LayoutControl1.Controls.Add(Me.grconipbranch)
+        Me.LayoutControl1.Controls.Add(Me.CtxtBranchCode)
+        Me.LayoutControl1.Controls.Add(Me.ctxtipAddress)
+        Me.LayoutControl1.Controls.Add(Me.grConFirm)
+        Me.LayoutControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LayoutControl1.Location = New System.Drawing.Point(0, 29)
+        Me.LayoutControl1.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.LayoutControl1.Name = "LayoutControl1"
+        Me.LayoutControl1.Padding = New System.Windows.Forms.Padding(9, 8, 9, 8)
+        Me.LayoutControl1.Root = Me.LayoutControlGroup1
+        Me.LayoutControl1.Size = New System.Drawing.Size(483, 221)
+        Me.LayoutControl1.TabIndex = 0
+        Me.LayoutControl1.Text = "LayoutControl1"
+        '
+        'grconipbranch
+        '
+        Me.grconipbranch.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.grconipbranch.Location = New System.Drawing.Point(186, 86)
+        Me.grconipbranch.MainView = Me.grvwipbranch
+        Me.grconipbranch.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.grconipbranch.Name = "grconipbranch"
+        Me.grconipbranch.Size = New System.Drawing.Size(288, 126)
+        Me.grconipbranch.TabIndex = 4
+        Me.grconipbranch.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grvwipbranch})
+        '
+        'grvwipbranch
+        '
+        Me.grvwipbranch.DetailHeight = 284
+        Me.grvwipbranch.GridControl = Me.grconipbranch
+        Me.grvwipbranch.Name = "grvwipbranch"
+        Me.grvwipbranch.OptionsBehavior.AllowAddRows = DevExpress.Utils.DefaultBoolean.[False]
+        Me.grvwipbranch.OptionsBehavior.AllowDeleteRows = DevExpress.Utils.DefaultBoolean.[False]
+        Me.grvwipbranch.OptionsBehavior.Editable = False
+        Me.grvwipbranch.OptionsBehavior.[ReadOnly] = True
+        Me.grvwipbranch.OptionsView.ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
+        Me.grvwipbranch.OptionsView.ShowGroupPanel = False
+        '
+        'CtxtBranchCode
+        '
+        Me.CtxtBranchCode.Location = New System.Drawing.Point(162, 9)
+        Me.CtxtBranchCode.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.CtxtBranchCode.Name = "CtxtBranchCode"
+        Me.CtxtBranchCode.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CtxtBranchCode.Properties.Appearance.Options.UseFont = True
+        Me.CtxtBranchCode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.CtxtBranchCode.Properties.Tag = "txtbranchcode"
+        Me.CtxtBranchCode.Size = New System.Drawing.Size(162, 20)
+        Me.CtxtBranchCode.StyleController = Me.LayoutControl1
+        Me.CtxtBranchCode.TabIndex = 0
+        '
+        'stccTextController
+        '
+        Me.stccTextController.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.stccTextController.Appearance.Options.UseFont = True
+        Me.stccTextController.Appearance.Options.UseForeColor = True
+        Me.stccTextController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.stccTextController.AppearanceDisabled.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceDisabled.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceDisabled.Options.UseBackColor = True
+        Me.stccTextController.AppearanceDisabled.Options.UseFont = True
+        Me.stccTextController.AppearanceDisabled.Options.UseForeColor = True
+        Me.stccTextController.AppearanceDropDown.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceDropDown.Options.UseFont = True
+        Me.stccTextController.AppearanceDropDownHeader.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.stccTextController.AppearanceFocused.BackColor = System.Drawing.Color.Gold
+        Me.stccTextController.AppearanceFocused.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceFocused.ForeColor = System.Drawing.Color.Black
+        Me.stccTextController.AppearanceFocused.Options.UseBackColor = True
+        Me.stccTextController.AppearanceFocused.Options.UseFont = True
+        Me.stccTextController.AppearanceFocused.Options.UseForeColor = True
+        Me.stccTextController.AppearanceReadOnly.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceReadOnly.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceReadOnly.Options.UseFont = True
+        Me.stccTextController.AppearanceReadOnly.Options.UseForeColor = True
+        '
+        'ctxtipAddress
+        '
+        Me.ctxtipAddress.Location = New System.Drawing.Point(162, 33)
+        Me.ctxtipAddress.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.ctxtipAddress.Name = "ctxtipAddress"
+        Me.ctxtipAddress.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtipAddress.Properties.Appearance.Options.UseFont = True
+        Me.ctxtipAddress.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtipAddress.Properties.Tag = "txtipaddress"
+        Me.ctxtipAddress.Size = New System.Drawing.Size(162, 20)
+        Me.ctxtipAddress.StyleController = Me.LayoutControl1
+        Me.ctxtipAddress.TabIndex = 0
+        '
+        'grConFirm
+        '
+        Me.grConFirm.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.grConFirm.Location = New System.Drawing.Point(9, 86)
+        Me.grConFirm.MainView = Me.grvwFirmDetails
+        Me.grConFirm.Name = "grConFirm"
+        Me.grConFirm.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemCheckEdit1, Me.RepositoryItemCheckEdit2})
+        Me.grConFirm.Size = New System.Drawing.Size(173, 126)
+        Me.grConFirm.TabIndex = 1
+        Me.grConFirm.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grvwFirmDetails})
+        '
+        'grvwFirmDetails
+        '
+        Me.grvwFirmDetails.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.GridColumn1, Me.GridColumn2, Me.GridColumn3})
+        Me.grvwFirmDetails.DetailHeight = 284
+        Me.grvwFirmDetails.GridControl = Me.grConFirm
+        Me.grvwFirmDetails.Name = "grvwFirmDetails"
+        Me.grvwFirmDetails.OptionsBehavior.AllowAddRows = DevExpress.Utils.DefaultBoolean.[False]
+        Me.grvwFirmDetails.OptionsBehavior.AllowDeleteRows = DevExpress.Utils.DefaultBoolean.[False]
+        Me.grvwFirmDetails.OptionsBehavior.Editable = False
+        Me.grvwFirmDetails.OptionsDetail.AutoZoomDetail = True
+        Me.grvwFirmDetails.OptionsView.ColumnAutoWidth = False
+        Me.grvwFirmDetails.OptionsView.ShowAutoFilterRow = True
+        Me.grvwFirmDetails.OptionsView.ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
+        Me.grvwFirmDetails.OptionsView.ShowGroupPanel = False
+        '
+        'GridColumn1
+        '
+        Me.GridColumn1.Caption = "Select"
+        Me.GridColumn1.ColumnEdit = Me.RepositoryItemCheckEdit1
+        Me.GridColumn1.FieldName = "chk"
+        Me.GridColumn1.MinWidth = 17
+        Me.GridColumn1.Name = "GridColumn1"
+        Me.GridColumn1.Visible = True
+        Me.GridColumn1.VisibleIndex = 0
+        Me.GridColumn1.Width = 43
+        '
+        'RepositoryItemCheckEdit1
+        '
+        Me.RepositoryItemCheckEdit1.AutoHeight = False
+        Me.RepositoryItemCheckEdit1.Caption = "Check"
+        Me.RepositoryItemCheckEdit1.Name = "RepositoryItemCheckEdit1"
+        '
+        'GridColumn2
+        '
+        Me.GridColumn2.Caption = "Firm Code"
+        Me.GridColumn2.FieldName = "firmcode"
+        Me.GridColumn2.MinWidth = 17
+        Me.GridColumn2.Name = "GridColumn2"
+        Me.GridColumn2.OptionsColumn.AllowEdit = False
+        Me.GridColumn2.Visible = True
+        Me.GridColumn2.VisibleIndex = 1
+        Me.GridColumn2.Width = 86
+        '
+        'GridColumn3
+        '
+        Me.GridColumn3.Caption = "Effdate"
+        Me.GridColumn3.FieldName = "Effdate"
+        Me.GridColumn3.MinWidth = 17
+        Me.GridColumn3.Name = "GridColumn3"
+        Me.GridColumn3.Width = 64
+        '
+        'RepositoryItemCheckEdit2
+        '
+        Me.RepositoryItemCheckEdit2.AutoHeight = False
+        Me.RepositoryItemCheckEdit2.Caption = "Check"
+        Me.RepositoryItemCheckEdit2.Name = "RepositoryItemCheckEdit2"
+        '
+        'LayoutControlGroup1
+        '
+        Me.LayoutControlGroup1.AppearanceGroup.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlGroup1.AppearanceGroup.Options.UseFont = True
+        Me.LayoutControlGroup1.AppearanceItemCaption.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlGroup1.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlGroup1.CustomizationFormText = "Ip and Branch Master"
+        Me.LayoutControlGroup1.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
+        Me.LayoutControlGroup1.GroupBordersVisible = False
+        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.EmptySpaceItem1, Me.LayoutControlGroup2, Me.LayoutControlGroup3})
+        Me.LayoutControlGroup1.Name = "Ip and Branch Master"
+        Me.LayoutControlGroup1.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup1.Size = New System.Drawing.Size(483, 221)
+        Me.LayoutControlGroup1.TextVisible = False
+        '
+        'EmptySpaceItem1
+        '
+        Me.EmptySpaceItem1.AllowHotTrack = False
+        Me.EmptySpaceItem1.CustomizationFormText = "EmptySpaceItem1"
+        Me.EmptySpaceItem1.Location = New System.Drawing.Point(329, 0)
+        Me.EmptySpaceItem1.Name = "EmptySpaceItem1"
+        Me.EmptySpaceItem1.Size = New System.Drawing.Size(150, 58)
+        Me.EmptySpaceItem1.TextSize = New System.Drawing.Size(0, 0)
+        '
+        'LayoutControlGroup2
+        '
+        Me.LayoutControlGroup2.CustomizationFormText = "Order Info"
+        Me.LayoutControlGroup2.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.lblBranchCode, Me.lblIpAddress})
+        Me.LayoutControlGroup2.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlGroup2.Name = "Order Info"
+        Me.LayoutControlGroup2.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup2.Size = New System.Drawing.Size(329, 58)
+        Me.LayoutControlGroup2.TextVisible = False
+        '
+        'lblBranchCode
+        '
+        Me.lblBranchCode.Control = Me.CtxtBranchCode
+        Me.lblBranchCode.CustomizationFormText = "Branch Code"
+        Me.lblBranchCode.Location = New System.Drawing.Point(0, 0)
+        Me.lblBranchCode.Name = "lblBranchCode"
+        Me.lblBranchCode.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.lblBranchCode.Size = New System.Drawing.Size(319, 24)
+        Me.lblBranchCode.Text = "Branch Code"
+        Me.lblBranchCode.TextSize = New System.Drawing.Size(142, 16)
+        '
+        'lblIpAddress
+        '
+        Me.lblIpAddress.Control = Me.ctxtipAddress
+        Me.lblIpAddress.CustomizationFormText = "IP Address"
+        Me.lblIpAddress.Location = New System.Drawing.Point(0, 24)
+        Me.lblIpAddress.Name = "lblIpAddress"
+        Me.lblIpAddress.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
+        Me.lblIpAddress.Size = New System.Drawing.Size(319, 24)
+        Me.lblIpAddress.Text = "IP Address"
+        Me.lblIpAddress.TextSize = New System.Drawing.Size(142, 16)
+        '
+        'LayoutControlGroup3
+        '
+        Me.LayoutControlGroup3.CustomizationFormText = "Confirmation Info"
+        Me.LayoutControlGroup3.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem1, Me.LayoutControlItem2})
+        Me.LayoutControlGroup3.Location = New System.Drawing.Point(0, 58)
+        Me.LayoutControlGroup3.Name = "Confirmation Info"
+        Me.LayoutControlGroup3.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup3.Size = New System.Drawing.Size(479, 159)
+        Me.LayoutControlGroup3.TextVisible = False
+        '
+        'LayoutControlItem1
+        '
+        Me.LayoutControlItem1.Control = Me.grConFirm
+        Me.LayoutControlItem1.CustomizationFormText = "Button Info"
+        Me.LayoutControlItem1.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlItem1.MinSize = New System.Drawing.Size(128, 37)
+        Me.LayoutControlItem1.Name = "Button Info"
+        Me.LayoutControlItem1.Size = New System.Drawing.Size(177, 149)
+        Me.LayoutControlItem1.SizeConstraintsType = DevExpress.XtraLayout.SizeConstraintsType.Custom
+        Me.LayoutControlItem1.Text = "Select"
+        Me.LayoutControlItem1.TextLocation = DevExpress.Utils.Locations.Top
+        Me.LayoutControlItem1.TextSize = New System.Drawing.Size(142, 16)
+        '
+        'LayoutControlItem2
+        '
+        Me.LayoutControlItem2.Control = Me.grconipbranch
+        Me.LayoutControlItem2.CustomizationFormText = "Free Text Info"
+        Me.LayoutControlItem2.Location = New System.Drawing.Point(177, 0)
+        Me.LayoutControlItem2.MinSize = New System.Drawing.Size(118, 35)
+        Me.LayoutControlItem2.Name = "Free Text Info"
+        Me.LayoutControlItem2.Size = New System.Drawing.Size(292, 149)
+        Me.LayoutControlItem2.SizeConstraintsType = DevExpress.XtraLayout.SizeConstraintsType.Custom
+        Me.LayoutControlItem2.Text = "Ip And Branch Code Master"
+        Me.LayoutControlItem2.TextLocation = DevExpress.Utils.Locations.Top
+        Me.LayoutControlItem2.TextSize = New System.Drawing.Size(142, 16)
+        '
+        'stccLabelController
+        '
+        Me.stccLabelController.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.Appearance.Options.UseFont = True
+        Me.stccLabelController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.stccLabelController.AppearanceDisabled.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.stccLabelController.AppearanceDisabled.Options.UseBackColor = True
+        Me.stccLabelController.AppearanceDisabled.Options.UseFont = True
+        Me.stccLabelController.AppearanceDisabled.Options.UseForeColor = True
+        Me.stccLabelController.AppearanceDropDown.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceDropDown.Options.UseFont = True
+        Me.stccLabelController.AppearanceDropDownHeader.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.stccLabelController.AppearanceFocused.BackColor = System.Drawing.SystemColors.Info
+        Me.stccLabelController.AppearanceFocused.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceFocused.Options.UseBackColor = True
+        Me.stccLabelController.AppearanceFocused.Options.UseFont = True
+        Me.stccLabelController.AppearanceReadOnly.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceReadOnly.Options.UseFont = True
+        '
+        'GridView1
+        '
+        Me.GridView1.Name = "GridView1"
+        '
+        'brMainMenu
+        '
+        Me.brMainMenu.AllowCustomization = False
+        Me.brMainMenu.AllowQuickCustomization = False
+        Me.brMainMenu.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.Bar1})
+        Me.brMainMenu.DockControls.Add(Me.barDockControlTop)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlBottom)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlLeft)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlRight)
+        Me.brMainMenu.Form = Me
+        Me.brMainMenu.HideBarsWhenMerging = False
+        Me.brMainMenu.Images = Me.ImageCollectionNew
+        '
+        'Bar1
+        '
+        Me.Bar1.BarAppearance.Normal.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Bar1.BarAppearance.Normal.Options.UseFont = True
+        Me.Bar1.BarName = "Tools"
+        Me.Bar1.DockCol = 0
+        Me.Bar1.DockRow = 0
+        Me.Bar1.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
+        Me.Bar1.Text = "Tools"
+        '
+        'barDockControlTop
+        '
+        Me.barDockControlTop.CausesValidation = False
+        Me.barDockControlTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barDockControlTop.Location = New System.Drawing.Point(0, 0)
+        Me.barDockControlTop.Manager = Me.brMainMenu
+        Me.barDockControlTop.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlTop.Size = New System.Drawing.Size(483, 29)
+        '
+        'barDockControlBottom
+        '
+        Me.barDockControlBottom.CausesValidation = False
+        Me.barDockControlBottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barDockControlBottom.Location = New System.Drawing.Point(0, 250)
+        Me.barDockControlBottom.Manager = Me.brMainMenu
+        Me.barDockControlBottom.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlBottom.Size = New System.Drawing.Size(483, 0)
+        '
+        'barDockControlLeft
+        '
+        Me.barDockControlLeft.CausesValidation = False
+        Me.barDockControlLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me.barDockControlLeft.Location = New System.Drawing.Point(0, 29)
+        Me.barDockControlLeft.Manager = Me.brMainMenu
+        Me.barDockControlLeft.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlLeft.Size = New System.Drawing.Size(0, 221)
+        '
+        'barDockControlRight
+        '
+        Me.barDockControlRight.CausesValidation = False
+        Me.barDockControlRight.Dock = System.Windows.Forms.DockStyle.Right
+        Me.barDockControlRight.Location = New System.Drawing.Point(483, 29)
+        Me.barDockControlRight.Manager = Me.brMainMenu
+        Me.barDockControlRight.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlRight.Size = New System.Drawing.Size(0, 221)
+        '
+        'ImageCollectionNew
+        '
+        Me.ImageCollectionNew.ImageStream = CType(resources.GetObject("ImageCollectionNew.ImageStream"), DevExpress.Utils.ImageCollectionStreamer)
+        Me.ImageCollectionNew.Images.SetKeyName(0, "New_16x16.gif")
+        Me.ImageCollectionNew.Images.SetKeyName(1, "Save_16x16.PNG")
+        Me.ImageCollectionNew.Images.SetKeyName(2, "Reset_16x16.PNG")
+        Me.ImageCollectionNew.Images.SetKeyName(3, "Edit_16x16.PNG")
+        Me.ImageCollectionNew.Images.SetKeyName(4, "Delete_16x16.PNG")
+        Me.ImageCollectionNew.Images.SetKeyName(5, "Close_16x16.PNG")
+        Me.ImageCollectionNew.Images.SetKeyName(6, "FirstRecord_16x16.PNG")
+        Me.ImageCollectionNew.InsertGalleryImage("find_16x16.png", "images/edit/find_16x16.png", DevExpress.Images.ImageResourceCache.Default.GetImage("images/edit/find_16x16.png"), 7)
+        Me.ImageCollectionNew.Images.SetKeyName(7, "find_16x16.png")
+        Me.ImageCollectionNew.Images.SetKeyName(8, "refresh_16x16.png")
+        Me.ImageCollectionNew.InsertGalleryImage("printer_16x16.png", "images/print/printer_16x16.png", DevExpress.Images.ImageResourceCache.Default.GetImage("images/print/printer_16x16.png"), 9)
+        Me.ImageCollectionNew.Images.SetKeyName(9, "printer_16x16.png")
+        Me.ImageCollectionNew.InsertGalleryImage("close_16x16.png", "images/actions/close_16x16.png", DevExpress.Images.ImageResourceCache.Default.GetImage("images/actions/close_16x16.png"), 10)
+        Me.ImageCollectionNew.Images.SetKeyName(10, "close_16x16.png")
+        '
+        'imgcollection
+        '
+        Me.imgcollection.ImageStream = CType(resources.GetObject("imgcollection.ImageStream"), DevExpress.Utils.ImageCollectionStreamer)
+        Me.imgcollection.Images.SetKeyName(0, "firstrecord_16x16.gif")
+        Me.imgcollection.Images.SetKeyName(1, "fastbackward_16x16.gif")
+        Me.imgcollection.Images.SetKeyName(2, "backward_16x16.gif")
+        Me.imgcollection.Images.SetKeyName(3, "forward_16x16.gif")
+        Me.imgcollection.Images.SetKeyName(4, "fastforward_16x16.gif")
+        Me.imgcollection.Images.SetKeyName(5, "lastrecord_16x16.gif")
+        Me.imgcollection.Images.SetKeyName(6, "new1_16x16.gif")
+        Me.imgcollection.Images.SetKeyName(7, "delete1_16x16.PNG")
+        Me.imgcollection.Images.SetKeyName(8, "edit_16x16.gif")
+        Me.imgcollection.Images.SetKeyName(9, "save_16x16.PNG")
+        Me.imgcollection.Images.SetKeyName(10, "close_16x16.PNG")
+        '
+        'FrmLdIpAndBranchMaster
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(483, 250)
+        Me.Controls.Add(Me.LayoutControl1)
+        Me.Controls.Add(Me.barDockControlLeft)
+        Me.Controls.Add(Me.barDockControlRight)
+        Me.Controls.Add(Me.barDockControlBottom)
+        Me.Controls.Add(Me.barDockControlTop)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.Name = "FrmLdIpAndBranchMaster"
+        Me.Text = "IP and Branch Code Map"
+        CType(Me.LayoutControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.LayoutControl1.ResumeLayout(False)
+        CType(Me.grconipbranch, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grvwipbranch, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.CtxtBranchCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.stccTextController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtipAddress.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grConFirm, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grvwFirmDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCheckEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCheckEdit2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.lblBranchCode, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.lblIpAddress, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.stccLabelController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.brMainMenu, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ImageCollectionNew, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgcollection, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents CtxtBranchCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtipAddress As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblIpAddress As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents grconipbranch As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwipbranch As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grConFirm As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCheckEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents imgcollection As DevExpress.Utils.ImageCollection
+    Friend WithEvents lblBranchCode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmLdTerminalParameters
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmMasterPOA
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

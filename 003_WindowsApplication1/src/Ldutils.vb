@@ -1,0 +1,2 @@
+Public Class Ldutils
+End Class

@@ -1,0 +1,185 @@
+Option Compare Text
+
+Imports System.Configuration
+Imports System.Data
+Imports CCMService.Common
+Imports CCMService.Common.Logger
+Imports System.ServiceModel
+Imports CCMService.Entity
+
+''' <summary>
+''' Branch calls all go through the shared client in ServiceEndpoint.CCMServiceClient, so
+''' Branch_LD_Connect must run before any other function here.
+''' </summary>
+Module ModBranchDataCall
+    ''' <summary>
+    ''' Holds the credentials of the last branch login, and each Branch_LD_Connect replaces it.
+    ''' </summary>
+    Public loLogindet As LoginDetails = Nothing
+
+    ''' <summary>
+    ''' Builds a service client from the credentials and URI, then logs in through it. The result is
+    ''' the login outcome, with the service's message in pcErrorMessage.
+    ''' </summary>
+    Friend Function Branch_LD_Connect(pcUserID As String, pcUserPwd As String, pcServiceUri As String, ByRef pcErrorMessage As String) As Boolean
+        Try
+            loLogindet = New LoginDetails()
+            loLogindet.UserId = pcUserID
+            loLogindet.Password = pcUserPwd
+            ' The new client is stored shared, so a second connect replaces the client every later
+            ' branch call uses.
+            ServiceEndpoint.CCMServiceClient = (New ServiceEndpoint).CreateServiceClient(loLogindet, pcServiceUri)
+            Return ServiceEndpoint.CCMServiceClient.CCMLogin(pcErrorMessage)
+        Catch ex As Exception
+            CatchOperations(ex)
+        End Try
+    End Function
+
+    Friend Function Branch_LD_Disconnect() As Boolean
+        Return ServiceEndpoint.CCMServiceClient.CCMLogOut
+    End Function
+
+    ''' <summary>
+    ''' This only tests the credentials and data string. The client it builds is local and is not
+    ''' kept.
+    ''' </summary>
+    Friend Function Branch_DP_Connect(pcUserID As String, pcUserPwd As String, pcDataString As String, ByRef pcErrorMessage As String) As Boolean
+        ' This local shadows the module-level loLogindet, so the shared login details are left as
+        ' they were.
+        Dim loLogindet As LoginDetails = Nothing
+        Dim loDataSericeClient As DataProxy.DataServiceClient
+        Try
+            loLogindet = New LoginDetails()
+            loLogindet.UserId = pcUserID
+            loLogindet.Password = pcUserPwd
+            loLogindet.DataString = pcDataString
+            loDataSericeClient = (New ServiceEndpoint).CreateServiceClient(loLogindet, Nothing)
+            Return loDataSericeClient.TestDPConnect(pcErrorMessage)
+        Finally
+            loLogindet = Nothing
+        End Try
+    End Function
+
+    Friend Function Branch_LD_Execute(p_SQL As String) As String
+        CheckCommunicationStatus()
+        Return ServiceEndpoint.CCMServiceClient.ExecuteQuery(p_SQL)
+    End Function
+
+    Friend Function Branch_LD_Scalar(p_SQL As String) As String
+        CheckCommunicationStatus()
+        Return ServiceEndpoint.CCMServiceClient.ExecuteScalar(p_SQL)
+    End Function
+
+    ''' <summary>
+    ''' The file is uploaded before the query is sent, so the service receives the file before
+    ''' ExecuteQueryBlob runs.
+    ''' </summary>
+    Friend Function Branch_LD_ExecuteBlob(p_SQL As String, parameterName As String, FileFullname As String) As String
+        Using client As New System.Net.WebClient()
+            client.UploadFile(ServiceEndpoint.CCMServiceFileUploadUri, FileFullname)
+        End Using
+        Return ServiceEndpoint.CCMServiceClient.ExecuteQueryBlob(p_SQL, parameterName, FileFullname)
+
+    End Function
+
+    Friend Function Branch_LD_DataTable(p_SQL As String, ByRef p_Errormessage As String) As DataTable
+        Dim loZipFileDetail As CCMService.Entity.ZipFileDetail
+        Dim loZipFileOpClient As ZipFileOperation_Client
+        Dim ldtTemp As DataTable
+        CheckCommunicationStatus()
+        ' On this path the SQL is encrypted before it is written to the log.
+        If ConfigurationManager.AppSettings("WriteLog") = "Y" Then WriteLog(LogCategory.SQL, CryptingEngine.Encrypt(p_SQL))
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataTable(p_SQL, p_Errormessage)
+        ' A message starting with "99" means success. Anything else is a two-character code
+        ' followed by text, so "12Timeout" shows "Timeout". The message must be at least two
+        ' characters long.
+        If p_Errormessage.Substring(0, 2) <> "99" Then
+            WriteLog(LogCategory.ERR, p_Errormessage.Trim)
+            Errormanager.DisplayError(ERRMSG.ERR75, p_Errormessage.Substring(2) & " Query :- " & p_SQL, " ", "ZENSATRO: Branch_LD_DataTable", gcUserId)
+            Return Nothing
+        End If
+        ldtTemp = Nothing
+        ' The zipped result is unpacked into a table, and the unpacking client is disposed even if
+        ' unpacking throws.
+        loZipFileOpClient = New ZipFileOperation_Client()
+        Try
+            ldtTemp = loZipFileOpClient.ZipFileAsDataTable(loZipFileDetail)
+        Finally
+            If Not loZipFileOpClient Is Nothing Then loZipFileOpClient.Dispose()
+        End Try
+        Return ldtTemp
+
+    End Function
+
+    Friend Function Branch_LD_DataSet(p_Records As ArrayList, ByRef p_Errormessage As String) As DataSet
+        Dim loZipFileDetail As CCMService.Entity.ZipFileDetail
+        Dim loZipFileOpClient As ZipFileOperation_Client
+        Dim ldsTempDs As Data.DataSet
+        CheckCommunicationStatus()
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataSet(p_Records, p_Errormessage)
+        ' This uses the same "99" success rule as Branch_LD_DataTable, but a failure here returns
+        ' Nothing without writing a log entry.
+        If p_Errormessage.Substring(0, 2) <> "99" Then
+            Errormanager.DisplayError(ERRMSG.ERR91, p_Errormessage.Substring(2), "ModBranchDataCall", "ZENSATRO: Branch_LD_DataSet", gcUserId)
+            Return Nothing
+        End If
+        ldsTempDs = Nothing
+        loZipFileOpClient = New ZipFileOperation_Client()
+        Try
+            ldsTempDs = loZipFileOpClient.ZipFileAsDataSet(loZipFileDetail)
+        Finally
+            If Not loZipFileOpClient Is Nothing Then loZipFileOpClient.Dispose()
+        End Try
+        Return ldsTempDs
+
+
+    End Function
+
+    Friend Function Branch_LD_ExecProcedure(p_SPName As String, p_Parameter As ArrayList, p_CalledFrom As Long) As String
+        CheckCommunicationStatus()
+        Return ServiceEndpoint.CCMServiceClient.ExecuteProcedure(p_SPName, p_Parameter, p_CalledFrom)
+    End Function
+
+    Friend Function Branch_LD_ExecProcedureTemp(p_SPName As String, p_Parameter As ArrayList, p_CalledFrom As Long, pTempTables As ArrayList, ByRef pcErrMessage As String) As DataSet
+        Dim loZipFileDetail As CCMService.Entity.ZipFileDetail
+
+        Dim ldsTemp As DataSet = Nothing
+        Dim loZipFileOpClient As ZipFileOperation_Client
+
+        CheckCommunicationStatus()
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, pTempTables, pcErrMessage)
+
+        ' Codes 99, 97, 96 and 95 all carry a result to unpack. Any other code returns Nothing.
+        If pcErrMessage.ToString.Substring(0, 2) = "99" Or pcErrMessage.ToString.Substring(0, 2) = "97" Or pcErrMessage.ToString.Substring(0, 2) = "96" Or pcErrMessage.ToString.Substring(0, 2) = "95" Then
+            loZipFileOpClient = New ZipFileOperation_Client()
+            Try
+                ldsTemp = loZipFileOpClient.ZipFileAsDataSet(loZipFileDetail)
+            Finally
+                If Not loZipFileOpClient Is Nothing Then loZipFileOpClient.Dispose()
+            End Try
+        End If
+        Return ldsTemp
+
+    End Function
+
+    Private Function Branch_uploadFile(FileFullname As String) As String
+        Using client As New System.Net.WebClient()
+            client.UploadFile(ServiceEndpoint.CCMServiceFileUploadUri, FileFullname)
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' When the channel is not open, this shows a message and returns False. The callers in this
+    ''' module go on with the service call either way.
+    ''' </summary>
+    Private Function CheckCommunicationStatus() As Boolean
+
+        If ServiceEndpoint.CCMServiceClient.State <> CommunicationState.Opened Then
+            MessageBox.Show("Communication Channel Expired")
+            Return False
+        End If
+        Return True
+
+    End Function
+
+End Module

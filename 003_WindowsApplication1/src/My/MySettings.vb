@@ -1,0 +1,5 @@
+Namespace My
+    
+    Partial Friend NotInheritable Class MySettings
+    End Class
+End Namespace

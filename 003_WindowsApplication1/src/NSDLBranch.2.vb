@@ -1,0 +1,22 @@
+Option Strict Off
+Public Class NSDLBranch
+
+    ''' <summary>
+    ''' The text here asks for the DP code, though the field keeps the firm field's name.
+    ''' </summary>
+    Private chkCboEditFirmNo As String = " ( Required Field ) DP Code . "
+    Private leRegionCode As String = " ( Required Field ) Region Code. "
+    Private ctxtBranchCode As String = " ( Required Field ) Branch Code. "
+    Private ctxtBranchName As String = " ( Required Field ) Branch Name. "
+    Private ctxtAdd1 As String = " ( Required Field ) Address 1 Field. "
+    Private ctxtAdd2 As String = " Address 2 Field. "
+    Private ctxtAdd3 As String = " Address 3 Field. "
+    Private ntxtTelNo As String = " Telephone no of the branch. "
+    Private ntxtFaxNo As String = " Fax No of the Branch. "
+    Private ctxtEmailId As String = " Email Id of the branch. "
+    Private ctxtCity As String = " ( Required Field ) Branch present in the city. "
+    Private ntxtPinCode As String = " Pincode of the branch city. "
+    Private mctxtState As String = " Branch present in the state. "
+    Private mctxtCountry As String = " Branch present in the country. "
+
+End Class

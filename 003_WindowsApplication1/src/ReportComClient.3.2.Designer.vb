@@ -1,0 +1,4 @@
+Partial Class ReportComClient
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class ReportUtirptII
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Layout and bands come from the designer partial; this adds nothing.
+''' </summary>
+Public Class ReportUtirptVII
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class ReportUtirptX
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class ReportUtirptX
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

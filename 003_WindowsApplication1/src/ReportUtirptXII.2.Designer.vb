@@ -1,0 +1,4 @@
+Partial Class ReportUtirptXII
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class RptDalvezoPCRLetter
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class RptElmevexWelcome
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+    Friend WithEvents XrTableRow47 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell25 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents GroupHeaderLogin As DevExpress.XtraReports.UI.GroupHeaderBand
+    Friend WithEvents tcbouser As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents trbopass As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents tcbopass As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTable15 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow51 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell51 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTable14 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow50 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell50 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTable13 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow49 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell49 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTable12 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow48 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell48 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrLabel2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrTable18 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow54 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell54 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTable17 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow53 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label53 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow56 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell27 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow55 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell26 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow52 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell24 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableCell28 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableCell30 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableCell31 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableCell35 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableCell36 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableCell37 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableCell32 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableCell33 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableCell34 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents xrlblfirmno As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents xrlblcomclno As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrTableCell39 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableCell38 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents PageHeader As DevExpress.XtraReports.UI.PageHeaderBand
+    Friend WithEvents GroupFooter1 As DevExpress.XtraReports.UI.GroupFooterBand
+    Friend WithEvents WinControlContainer1 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grConStatusA As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwStatusA As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents WinControlContainer2 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grConStatusB As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwStatusB As DevExpress.XtraGrid.Views.Grid.GridView
+End Class

@@ -1,0 +1,67 @@
+Partial Public Class RptKsSpecialBrokDet
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+    Friend WithEvents ctxtFutIntrDelAstMinbrokPSund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryDelAstMinbrokPSund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraMinbrokPSund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryMinbrokPSund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryBrokperLotund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntrBrokperLotund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryDelAstBrokPLund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraBrokperLotund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpiryBrokperLotund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel282 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel286 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel288 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel289 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel292 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutPercexpiryund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobBrokRtHydund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobOpPosIntund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobbrokpercund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarrybrokpercund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryMinperShund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraMinperShund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutDelAsCarryMinperShund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutDelAsIntraMinperShund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpiryMinperShund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpDelAstMinbrokPSund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntrDelAstMinbrokPSund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryDelAstMinbrokPSund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraMinbrokPSund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryMinbrokPSund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryBrokperLotund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntrBrokperLotund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryDelAstBrokPLund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraBrokperLotund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpiryBrokperLotund4 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel380 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel381 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel382 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel383 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel384 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutPercexpiryund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobBrokRtHydund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobOpPosIntund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobbrokpercund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarrybrokpercund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryMinperShund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraMinperShund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutDelAsCarryMinperShund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutDelAsIntraMinperShund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpiryMinperShund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpDelAstMinbrokPSund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntrDelAstMinbrokPSund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryDelAstMinbrokPSund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraMinbrokPSund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryMinbrokPSund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryBrokperLotund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntrBrokperLotund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryDelAstBrokPLund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraBrokperLotund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpiryBrokperLotund5 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents grpFnoOptionUnder As DevExpress.XtraReports.UI.GroupHeaderBand
+    Friend WithEvents subbandfnoOptunder1 As DevExpress.XtraReports.UI.SubBand
+    Friend WithEvents lblscriptfnoOptUnder1 As DevExpress.XtraReports.UI.XRLabel
+
+End Class

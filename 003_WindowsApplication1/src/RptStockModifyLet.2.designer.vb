@@ -1,0 +1,49 @@
+Partial Class RptStockModifyLet
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+    Friend WithEvents Detail As DevExpress.XtraReports.UI.DetailBand
+    Friend WithEvents WinControlContainer1 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grconstatus1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents WinControlContainer2 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grconstatus2 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents WinControlContainer3 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grconstatus3 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents WinControlContainer4 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grconstatus4 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents WinControlContainer5 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grconstatus5 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents WinControlContainer6 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grconstatus6 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents WinControlContainer7 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grconstatus7 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents WinControlContainer8 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grconstatus8 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents WinControlContainer9 As DevExpress.XtraReports.UI.WinControlContainer
+    Friend WithEvents grconstatus9 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents TopMargin As DevExpress.XtraReports.UI.TopMarginBand
+    Friend WithEvents BottomMargin As DevExpress.XtraReports.UI.BottomMarginBand
+    Friend WithEvents PageHeader As DevExpress.XtraReports.UI.PageHeaderBand
+    Friend WithEvents xrlblCompanyHeader As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents logoReportHeader As DevExpress.XtraReports.UI.XRPictureBox
+    Friend WithEvents GroupHeader1 As DevExpress.XtraReports.UI.GroupHeaderBand
+    Friend WithEvents XrTable20 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRowAdd1 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents xrlblcompanyadd1 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRowAdd2 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents xrlblcompanyadd2 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRowAdd3 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents xrlblcompanyadd3 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTable6 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow24 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label2 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow25 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label3 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow26 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label4 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow27 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label5 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow28 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label7 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow29 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label8 As DevExpress.XtraReports.UI.XRTableCell
+End Class

@@ -1,0 +1,4 @@
+Partial Class RptUCCExport
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

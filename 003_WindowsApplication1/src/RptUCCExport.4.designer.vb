@@ -1,0 +1,4 @@
+Partial Public Class RptUCCExport
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,20 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class RptUCCExport
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+    'Required by the Designer
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+End Class

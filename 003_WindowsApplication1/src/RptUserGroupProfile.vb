@@ -1,0 +1,4 @@
+Partial Public Class RptUserGroupProfile
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

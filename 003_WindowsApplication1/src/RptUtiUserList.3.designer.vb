@@ -1,0 +1,4 @@
+Partial Class RptUtiUserList
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

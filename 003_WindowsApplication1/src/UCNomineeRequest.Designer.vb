@@ -1,0 +1,25 @@
+Partial Class UCNomineeRequest
+    Inherits UCRequestModuleBase
+
+    Public Sub New()
+        InitializeComponent()
+        InitializeModule()
+    End Sub
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Private srcLocation As LocationTrio = Nothing
+    Private srcEmployee As LocationTrio = Nothing
+    Private srcContact As System.Windows.Forms.Binding = Nothing
+
+End Class

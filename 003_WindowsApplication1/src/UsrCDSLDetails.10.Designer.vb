@@ -1,0 +1,51 @@
+Partial Class UsrCDSLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents ctxtcdslforeignfax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslforeignfax As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslforeignzip As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslforeignzip As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslforeignstate As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslforeignstate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem49 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents PictureEdit1 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents cdslbosignature As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grConcdslmicrbankdetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwcdslmicrbankdetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblcdslmicrbankdetailsgrid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grConcdsldividendbankdetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwcdsldividendbankdetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblcdsldividendbankdetailsgrid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup7 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lecdslclearingmemberexchid As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents grpcdslclearingmemberdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblcdslclearingmemberexchid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ntxtcdslclearingmembercorpid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslclearingmembercorpid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ntxtcdslclearingmemberid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslclearingmember As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslsmartcardnumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslsmartcardnumber As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lecdslnriindianstate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents grpcdslsmartcarddet As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblcdslnriindianstate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslnriindianaddr1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslnriindianaddr1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpcdslnriindianaddr As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblcdslnriindianaddr2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslnriindianaddr3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslnriindianphone As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslrbirefnumber As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslgeneralremark As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslsebiregdate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslremissischm As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslccemailaddr As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslitcircleward As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslsebiregnumber As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdsladdlphone As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpcdslsebiregistration As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpcdsladdlphoneno As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ddpcdslrbidate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblcdslrbidate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpcdslrbidetails As DevExpress.XtraLayout.LayoutControlGroup
+End Class

@@ -1,0 +1,55 @@
+Partial Class UsrCDSLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents LabelControl57 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem179 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem98 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem99 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem97 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents chkcdsldigitalflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem107 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpcdsldigitalflag As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents RepositoryItemchkutiSOAbyemail As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumn53 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn150 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn149 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn148 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Remarks As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemctxtldlabelidentifier2 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemctxtldlabelidentifier3 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemctxtnsdlgroupcode As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemTextEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemdivbankifsc As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItembankifsc As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents picCDSLPOASign As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents LayoutControlItem200 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn152 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn151 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ntxtcdslproduct As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslprod As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslprodname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem201 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents DEL As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Repocdslpoaremark As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Repocdslmasterpoadel As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepocdslNRIdivibankmicr As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents ImageCollection2 As DevExpress.Utils.ImageCollection
+    Friend WithEvents Repocdslboasname As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents EmptySpaceItem118 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem226 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents imgNORBENOAgentMaster As DevExpress.Utils.ImageCollection
+    Friend WithEvents Repolecdslsubstatus1 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents RepositoryItemGridLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ddpcdsldob As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblcdsldob As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslgroupcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpcdslFlagdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem254 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cmbcdslbsdaflag As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LayoutControlItem321 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdsluidnumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem323 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkcdslplprocinstandinst As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdsldownloademailtokra As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdslregsflag As DevExpress.XtraEditors.CheckEdit
+End Class

@@ -1,0 +1,62 @@
+Partial Class UsrCDSLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents grvwcdslnominee As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grconcdslnmguardian As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwcdslnmguardian As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ddpcdslDemiseIntimationDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblDemiseIntimationDate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtCDSLReasondelayprocclosurereq As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblCDSLReasondelayprocclosurereq As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem125 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctxtcdsllabelidentifier1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsllabelidentifier3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem127 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem106 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem10 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem128 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem129 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctxtcdsllabelidentifier5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem130 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem131 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctxtcdsllabelidentifier6 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsllabelidentifier7 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem132 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem133 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem134 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl7 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctxtcdsllabelidentifier8 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsllabelidentifier9 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem135 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem136 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem138 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem139 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl9 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl8 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctxtcdsllabelidentifier10 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsllabelidentifier11 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem140 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem141 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem142 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem143 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl11 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl10 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctxtcdsllabelidentifier12 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsllabelidentifier13 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem144 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem145 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem146 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem147 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblLabelIdentifire1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblLabelIdentifire10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblLabelIdentifire9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblLabelIdentifire7 As DevExpress.XtraEditors.LabelControl
+
+End Class

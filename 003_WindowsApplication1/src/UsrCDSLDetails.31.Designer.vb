@@ -1,0 +1,55 @@
+Partial Class UsrCDSLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents lblLabelIdentifire28 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl36 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LayoutControlItem203 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl38 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl37 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctxtcdsllabelidentifier36 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsllabelidentifier37 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsllabelidentifier38 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem204 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem205 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem206 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem207 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem208 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl40 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl39 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblLabelIdentifire39 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblLabelIdentifire38 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblLabelIdentifire37 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblLabelIdentifire36 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtcdsllabelidentifier39 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsllabelidentifier40 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem209 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem210 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem211 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem212 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblLabelIdentifire40 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlGroup6 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControl2 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents grconcdslholderdt As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwcdslholderdt As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem214 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem213 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lecdsl1stNomIncapInd As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem215 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lecdsl2ndnomIncapInd As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem216 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lecdsl3rdnomIncapInd As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem217 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslutiablimitincap As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslablimitincap As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslperlimitincap As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslnomno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpcdslincapdatefrom As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ctxtcdslBalablimitincap As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents tabcdslMultinomineedetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents NomGurdDetTab As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents LayoutControlGroup8 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem218 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem219 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem220 As DevExpress.XtraLayout.LayoutControlItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class UsrCDSLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents LayoutControlItem223 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem224 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem11 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem16 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem225 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lycNomineeDetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lcgGuardianDetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lecdslfhholderincapmark As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem227 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpcdslincapdateto As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LayoutControlItem222 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Btnpennydropverify As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Lblpennydropverify As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslpennydropflag As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Dcdslpennydrop As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents Ctxtcdslpennydropname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem228 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Lblpennydropdate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Lblpennydropname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leBSDAConsentMode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblBSDAConsentMode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpCoparcenersHUFKarta As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtCDSLNameofKarta As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCDSLKartaISDCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCDSLKartaMobileNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNameofKarta As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblKartaISDCode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblKartaMobileNo As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grConCDSLHUFCoparceners As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwCDSLHUFCoparceners As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ctxtCDSLKartaUID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCDSLKartaEmailid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCDSLKartaRemark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblKartaUID As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblKartaEmailid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblKartaRemark As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem234 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SrNo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NameoCOP As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CoParcnerPAN As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CoParcnerRelation As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CoParcnerStatus As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ctxtNomOtherRelation As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNomOtherRelation As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem9 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxt2ndNomOtherRelation As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbl2ndNomOtherRelation As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem39 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxt3rdNomOtherRelation As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbl3rdNomOtherRelation As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem47 As DevExpress.XtraLayout.EmptySpaceItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class UsrCDSLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents lblnmguardianaddress2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnmguardianaddress3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnmguardiancity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnomineestate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnmguardianstate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpcdslnomineedob As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblnomineedob As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chknomineecorreadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ddpcdslnomineesetupdt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents chkcdslnomineeminorflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem85 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnomineesetupdt As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem87 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chknmguardiancorreadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknomineepermadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem88 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem90 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chknmguardianpermeadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem91 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnomineecountry As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslnomineepin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnmguardiancountry As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslnmguardianpin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnomineepincode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnmguardianpin As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents btncdslnomineepanveri As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem59 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents btncdslnmguardianpanveri As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem58 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem45 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents tabcdslbackofficedetailsI As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtcdslnriindianphone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslnriindianaddr2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpcdslsebiregdate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ctxtcdslsebiregnumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslnriindianaddr3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslremmisschm As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsladdlphone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslrbirefnumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslcircleward As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslccemailaddr As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslgeneralremark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ntxtcdslacclosereasoncode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkcdslomitholdingstatementprinting As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdslomittranstateprinting As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItemuid As DevExpress.XtraLayout.LayoutControlItem
+End Class

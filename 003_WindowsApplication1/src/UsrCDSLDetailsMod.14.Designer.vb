@@ -1,0 +1,59 @@
+Partial Class UsrCDSLDetailsMod
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents ctxtcdsluidnumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem323 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkcdslplprocinstandinst As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdsldownloademailtokra As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdslregsflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem324 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem325 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem326 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lecdslannualrpt As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem73 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslshUID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem330 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslthUID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem332 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn320 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn303 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn306 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repochkcdslfeedel As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents ctxtcdslReasoncode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem342 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grconcdslautoemail As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwcdslautoemail As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LayoutControlItem350 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn313 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn314 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn315 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemComboBox4 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridColumn316 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemTextEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn317 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemDateEdit9 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents grpcdslbasicdataIV As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtcdslbackofffreezreason As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkcdslbackofffreez As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents grpcdslfreezedetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem351 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem352 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem135 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents chkcdslkra2ndholder As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdslkra1stholder As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents grpcdslkraregistered As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem353 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem354 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LabelControl87 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkcdslfaxindiminidy As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdslkra3rdholder As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem357 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem355 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem356 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LabelControl99 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl98 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem358 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem359 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LabelControl134 As DevExpress.XtraEditors.LabelControl
+
+End Class

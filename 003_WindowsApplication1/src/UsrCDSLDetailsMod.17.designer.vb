@@ -1,0 +1,56 @@
+Partial Class UsrCDSLDetailsMod
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents ctxtcdsl2ndnomcity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpcdsl2ndnomdob As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpcdsl2ndnomsetupdt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lbl2ndnomineecountry As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnomineepincode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnomcorreadd As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkcdsl2ndnomcorreadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lbl2ndnomsameasperm As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents label2ndnomaddperm As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lbl2ndnomperadd As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkcdsl2ndnomperadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lbl2ndnomminorchk As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkcdsl2ndnomminor As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lbl2ndnomemail As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdsl2ndnomEmail As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsl2ndnomPhone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbl2ndnomphn As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnomineeuid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdsl2ndnomuid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbl2ndnompanverify As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents btncdsl2ndnompanveri As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ctxtcdsl2ndnompin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbl2ndnomsameascorres As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents label2ndnomaddcorres As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents grpcdsl2ndNmguardiandet As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents EmptySpaceItem205 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem193 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents lbl2ndnmguardianpan As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianfirstname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianmiddlename As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianlastname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianaddress1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianaddress2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianaddress3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardiancity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianstate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardiancorreadd As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianpermeadd As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardiancountry As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianpin As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianpanverify As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianaddasperorres As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndnmguardianaddasperperm As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdsl2ndnmguarpan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsl2ndnmguarfirstname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsl2ndnmguarmiddlename As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsl2ndnmguarlastname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsl2ndnmguaraddress1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsl2ndnmguaraddress2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsl2ndnmguaraddress3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsl2ndnmguarcity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chk2ndnmguardiancorreadd As DevExpress.XtraEditors.CheckEdit
+End Class

@@ -1,0 +1,50 @@
+Partial Class UsrCDSLDetailsMod
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents chkcdslomittranstateprinting As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItemuid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkcdslomittranstatewhileprintingbills As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdslomitbillprinting As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdslsignattachflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdslacfreezeflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdsltransferfindettold As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdsleasiestfacilityofBO As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdsleasyfacilityofBO As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdslallwsms As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ctxtcdslmobile1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grConcdslindivbrkup As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwcdslindivbrkup As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ntxtcdsluserdifineddata5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ntxtcdsluserdifineddata3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsluserdifineddata1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsluserdifineddata2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ntxtcdsluserdifineddata4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpcdslacclosereqdt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpcdslaccloseapprdt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ctxtcdslmobile2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslmobile3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grconcdslsmsoptions As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwcdslsmsinfo As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grConcdslsharinginfo As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwcdslsharinginfo As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Optcdslinitiatedby As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents grpCDSLPermenantforeigndetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpbankorotherdetailsfornri As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtcdslforeignphone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslforeignphone As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpcdslpermenantaddress As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpcdslcorrespondancetaddress As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtcdslpermanentaddr1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslperfax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslcorraddress1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslcorraddress2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslcorraddress3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslcorrcity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslcorrstate As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslcorrpincode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslcorrtelephone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslcorrfax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslcorremail As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslpermanentaddr1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslpermanentaddr3 As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,4 @@
+Partial Class UsrDalveZoDet
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class

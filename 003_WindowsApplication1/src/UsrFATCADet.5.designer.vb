@@ -1,0 +1,53 @@
+Partial Class UsrFATCADet
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents leSHTaxPayReason1 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leSHTaxPayReason2 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leSHTaxPayReason3 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leSHTaxPayReason4 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtSHFatcaTaxpay1remark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtSHFatcaTaxpay2remark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtSHFatcaTaxpay3remark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtSHFatcaTaxpay4remark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpSHCRSDeclaration As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents chkTHFatcaUSResident As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkTHFatcaUSPermResident As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkTHFatcaUSCitizen As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents leTHTaxPayReason1 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leTHTaxPayReason2 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leTHTaxPayReason3 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leTHTaxPayReason4 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtTHFatcaTaxpay1remark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtTHFatcaTaxpay2remark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtTHFatcaTaxpay3remark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtTHFatcaTaxpay4remark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpTHCRSDeclaration As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents chkFatcaUSPermResident As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkFatcaUSCitizen As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlGroup54 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem618 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem617 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem616 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem611 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem603 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem612 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem604 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem613 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem605 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem614 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem606 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem615 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem175 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlGroup57 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem599 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem600 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem608 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem609 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup56 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem597 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem598 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItemSHN As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem607 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup58 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem601 As DevExpress.XtraLayout.LayoutControlItem
+End Class

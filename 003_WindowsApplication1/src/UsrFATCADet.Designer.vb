@@ -1,0 +1,51 @@
+Partial Class UsrFATCADet
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents tbPage As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents StyleController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents EmptySpaceItem7 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem14 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblsubbrokvaliddt As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkW8BENE As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkPassiveNFFE As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlGroup4 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItemuid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup7 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents DxValidationProvider1 As CCMDXValidationProvider
+    Friend WithEvents RepositoryItemchkutiSOAbyemail As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents ImageCollection2 As DevExpress.Utils.ImageCollection
+    Friend WithEvents EmptySpaceItem118 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem226 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents imgNORBENOAgentMaster As DevExpress.Utils.ImageCollection
+    Friend WithEvents GridColumn320 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn303 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RadioGroup1 As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents LayoutControlItem364 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup13 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem365 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem366 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents RepositoryItemDateEdit11 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents ctxtFatcaPlaceofBirth As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leFatcaSHDataSource As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHAddressType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHIDProof1 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHIDProof2 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHIDProof3 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHIDProof4 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHSourceWealth As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHFFIFlag As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHExchangeList As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHUccCategory As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHTaxResidence1 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHTaxResidence2 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHTaxResidence3 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHTaxResidence4 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSHCorporateService As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtFatcaSHGIINNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leFatcaSHTaxexemptcode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtFatcaSHNatureofBusiness As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtFatcaSHTaxPayID2 As DevExpress.XtraEditors.TextEdit
+End Class

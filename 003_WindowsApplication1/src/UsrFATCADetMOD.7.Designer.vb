@@ -1,0 +1,4 @@
+Partial Class UsrFATCADetMOD
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class

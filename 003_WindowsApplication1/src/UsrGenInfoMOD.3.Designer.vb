@@ -1,0 +1,50 @@
+Partial Class UsrGenInfoMOD
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents leGenpermstate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblpermenantstate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem7 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem14 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblsubbrokvaliddt As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtcdslfirmnameforld As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblcdslfirmnameforld As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup4 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItemuid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup7 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents chkselectdummyrecord As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem145 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem144 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Btncanceldummyrecord As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem146 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Btnconfirmdummyrecord As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem142 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkcreatedummyrecord As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem147 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grcoldummyactype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldummyacdesc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ctxtGenCommonBranch As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents lblcommonbr As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grcoldummysel As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents DxValidationProvider1 As CCMDXValidationProvider
+    Friend WithEvents grpGenPeremanentaddress As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpGenCorrespondenceaddress As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents chkGenSameasCorresp As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem54 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblgenselectdummy As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem83 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem70 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents lblgencreatedummy As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem84 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem86 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents RepositoryItemchkutiSOAbyemail As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents btngenreloaddata As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem199 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ImageCollection2 As DevExpress.Utils.ImageCollection
+    Friend WithEvents EmptySpaceItem118 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem226 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ntxtgenisdno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblgenisdno As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents imgNORBENOAgentMaster As DevExpress.Utils.ImageCollection
+End Class

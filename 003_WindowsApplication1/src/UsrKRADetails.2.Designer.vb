@@ -1,0 +1,4 @@
+Partial Class UsrKRADetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class UsrKRADetailsMOD
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class

@@ -1,0 +1,5 @@
+Partial Class UsrKRADetailsMOD
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+
+End Class

@@ -1,0 +1,40 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+    Friend WithEvents grcolprdcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoltranno As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ctxtldbankacno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpldbankdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblldbankacno As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldbankname As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldbankname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldbankactype As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldbankactype As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldbankbranchcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldbankbranchcode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldbankmicrcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldbankmicrcode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldbankpoaflag As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldbankpoaflag As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldbankproddesc As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldbankproduct As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldbankcodeform6a7a As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpldform6a7a As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblldbankcodeform6a7a As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldcashsegment As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldcashsegment As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpldbusinessrulessb As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtldfuturestrades As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldfuturestrades As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldoptiontrades As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldoptiontrades As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblsubbroker1name As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem13 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpldnriacflag As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents chkldnriacflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem15 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldprintbranchcontractatho As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpldprintbranchdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblldprintbranchcontractatho As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldprintbranchbillatho As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldprintbranchbillatho As DevExpress.XtraLayout.LayoutControlItem
+End Class

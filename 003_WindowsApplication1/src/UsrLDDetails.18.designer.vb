@@ -1,0 +1,53 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents grpldindividualdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblldindividualmiddlename As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldindividuallastname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grcolldreportcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolldreportname As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolldsendsms As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolldindicator As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolldvalue As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents EmptySpaceItem5 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem30 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents RepoItemsmsreportcombo As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents LayoutControlGroup4 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItemuid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup7 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents EmptySpaceItem65 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem66 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents chkldsendstockprices As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem141 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldsubgroupname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem80 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem73 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents chkldenableclacessflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem48 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Repoleprodactiveflag As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents grColfirmname As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColfirmcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Repochkselect As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents ddpldauthorizationdate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblldauthorizationdate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpldclautorizationdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents leldauthorizationtype As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldauthorizationtype As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldatuthoclientstatus As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldatuthoclientstatus As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn32 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents EmptySpaceItem84 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem33 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem20 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents chkldomgeoclient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem44 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldomgeoacronym As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldomgeoacronym As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldomgeoshortname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem50 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem26 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents grconldcarryforwardbrokerage As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwldcarryforbrokerage As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grcolcarryforexchange As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolcarryforbooktype As DevExpress.XtraGrid.Columns.GridColumn
+End Class

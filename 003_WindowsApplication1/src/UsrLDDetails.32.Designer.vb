@@ -1,0 +1,55 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents LayoutControlItem319 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem318 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem315 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem320 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grcolsegmentreason As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents EmptySpaceItem18 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxtldrelationshipcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldmcxfocustodian As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldmcxcashcustodian As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem334 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem335 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem336 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldrelationshipname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem337 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents RepositoryItemDateEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repodtdeliveryvalidupto As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents RepositoryItemDateEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents GridColumn320 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn303 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents EmptySpaceItem67 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents RepositoryItemTextEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents ntxtldcorrisdno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem345 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldcorrtelephone As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldcorrstd As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem346 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem347 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldpartneruid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem348 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn309 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents tabldreference As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grconldreference As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwldreference As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn310 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn311 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn312 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents LayoutControlItem349 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents repoldrefcode As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents ntxtldspaninterestrate As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpldotherdetailsV As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblldspaninrerestrate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ntxtldniftyspanbenefit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkldageingclient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldmarginclient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldPTSTClient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldMarginPlusClient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldIBTDietClient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldIBTWebPortal As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldIBTMOBILE As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldIBTTablet As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents leldspanintereston As DevExpress.XtraEditors.LookUpEdit
+End Class

@@ -1,0 +1,62 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents EmptySpaceItem38 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem39 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem36 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents grColDpRecoveryFlag As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repCboDpRecovery As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents grColNachUMRN As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColDpRecoveryDate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemDateEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents lblldDepositoryname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem20 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grcolCoditdietflag As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemComboBox2 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents ctxtldgurRelId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldnomRelId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblctxtldnomRelId As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblctxtldgurRelId As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldbankstatus As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldbankstatus As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chknIbtdotnetlite As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknIbtdotplus As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknibtdotnethttab As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknIbtlbs As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknIbtdotnethtmob As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknibtmobileex As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknibtdotnet As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknibtdotnetht As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknIbtdotnetapp As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlGroup11 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem56 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem35 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem39 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem19 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem54 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem55 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem53 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem52 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem32 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents grColBankStatus As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkWavetablet As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkWaveMobile As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem51 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem57 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GRCOLOPERATION As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkEFEflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ntxtleinumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem58 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem59 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lelduccclientSubcategory As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem60 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkntdsonbrokrage As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem61 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem25 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents EmptySpaceItem37 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents grcolbankupiid As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItembankupiid As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+
+End Class

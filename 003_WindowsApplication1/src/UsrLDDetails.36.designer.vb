@@ -1,0 +1,54 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents ctxtldbankupiid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem62 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpldreactivationdate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LayoutControlItem63 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grconldcommoditydet As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwldcommoditydet As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents LayoutControlItem67 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldcommoditycategory As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlGroup12 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem68 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem40 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkDirectctclsebimtf As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem69 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem72 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem42 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ntxtFOInterest As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblFOInterest As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ntxtCurrencyInt As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblCurrencyInt As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leOrderPerHighLow As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents cbbankforCMS1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grColIntrazerobrok As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ntxtDietCharges As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblDietCharges As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem29 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxtNiftyRules As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtRealFamilyCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem74 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblsdoNiftybaseorfloor As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtRealFamilyName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem75 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtBankRules As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtStockRules As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblsdoBankbaseorfloor As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcsdoStockBaseorfloor As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem43 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoLDNiftyRules As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepoldBankRules As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepoldStockRule As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepoLDNiftyRules1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepoldBankRules1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepoldStockRule1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepoldSLBMRule1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+End Class

@@ -1,0 +1,49 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents LayoutControlItem102 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem103 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldshguarcountry As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpldshnomineedetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpldshguardiandetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem104 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldshnomfax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem105 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldshnomcity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshnomtel2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshguartel2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem107 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem108 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem109 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem110 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldshguartel1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshnommobile As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem114 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem113 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldshnomstate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtldshguarpager As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshguarrelid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshnomtel3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshguarfax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpldshnomdob As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LayoutControlItem117 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem119 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem120 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem115 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem116 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem118 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldshnomuid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem121 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldshnompin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem122 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpshguardob As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LayoutControlItem123 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldshguarstate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem124 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldshguarmobile As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem126 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldshguaremail As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshguartel3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem127 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem129 As DevExpress.XtraLayout.LayoutControlItem
+End Class

@@ -1,0 +1,53 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents LayoutControl3 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroup18 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem132 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chk2ldnmguardsameascorres As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem142 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkld2nmguardsameaspermanan As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkld2nmsameascorresp As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkld2nmsameaspermanan As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem144 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem145 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem143 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkldshnomineeminor As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem146 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldshnomrelid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshnomemailid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshnomvid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshnomsharepercentage As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshguarprefix As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem147 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem153 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem158 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem159 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem160 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldnomemailid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem161 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldnomvid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem162 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldnomsharepercentage As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem163 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldguaremail As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldguarvid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldguarsharepercentage As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem165 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem164 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem166 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem45 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxtldshguarsharper As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshguarvid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem167 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem168 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldthguarsharepercentage As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthguarvid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem188 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem189 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents TextEdit52 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chk3ldnmguardsameascorres As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkld3nmguardsameaspermanan As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem217 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem218 As DevExpress.XtraLayout.LayoutControlItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents leldthguarstate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtldthguarcity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthguarpin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthguaradd1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthguaradd2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem190 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem325 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem326 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem249 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem250 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem322 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem323 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem324 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem251 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem253 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem254 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem172 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem191 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem173 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem192 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem174 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem175 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem182 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem183 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem184 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem176 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem179 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem180 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldthnompager As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkldthnomineeminor As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ctxtldthnomuid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthnomrelid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthnomemail As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthnomsharepercentage As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthnomvid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem171 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem178 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem181 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem193 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem194 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem195 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem196 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldthnomtel2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthguartel3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthnomtel3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthguartel2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem198 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem200 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem199 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem201 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldthguarpager As DevExpress.XtraEditors.TextEdit
+End Class

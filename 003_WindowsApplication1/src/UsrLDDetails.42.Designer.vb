@@ -1,0 +1,61 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents ctxtldthguaruid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthguarrelid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthguaremail As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem187 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem185 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem186 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem177 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents btnldshnompanverify As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ImageCollection3 As DevExpress.Utils.ImageCollection
+    Friend WithEvents LayoutControlItem219 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem47 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents btnldthnompanverify As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ImageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents LayoutControlItem209 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem48 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem49 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents leldthnomproof As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents EmptySpaceItem50 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem220 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldshnomidproof As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem233 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldnomidproof As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldnomineestate1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem51 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem52 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem46 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem54 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem55 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem53 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem56 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem57 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem58 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem63 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem59 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem60 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem61 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem62 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents chkEPIBenefit As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkPledgebenefit As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkCashMarginBenefit As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem203 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem204 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem213 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem64 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem70 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem71 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxtclientstatusremark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpremarkupdatedate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LayoutControlItem214 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblstatusremark As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ntxtBenefitpercentage As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblholdingcost1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grCAADHARPANSTATUS As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grconcpanstatusremark As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+
+End Class

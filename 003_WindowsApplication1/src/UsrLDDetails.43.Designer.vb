@@ -1,0 +1,60 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents ctxtvolbrokcode1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtvolbrokcode2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtvolbrokcode3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtvolbrokcode4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldsubcode5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldsubcode7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldsubcode6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldsubcode8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grcontradingallowed As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkGoldenReceipt As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem235 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem234 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn12 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn13 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn14 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkDeorderBrok As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SimpleLabelItem6 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem241 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn15 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn16 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkNRO As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GridColumn17 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn18 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn19 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn20 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents LabelControl37 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkldinstitparentsch As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents leldbankforcms As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl31 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkshowinclgstval As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkshowinclstampval As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkINSTreportingcllient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ctxtinstbackofficecode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpldBSEForm6A7A1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem327 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem328 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cbbankforCMS2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem329 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem330 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem331 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem332 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblinstbackofficecode1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem8 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem13 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem22 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem14 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents btnldshpanverify As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem70 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem31 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents btnldthpanverify As DevExpress.XtraEditors.SimpleButton
+
+End Class

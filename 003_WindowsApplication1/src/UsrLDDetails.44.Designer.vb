@@ -1,0 +1,52 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents ImageCollection4 As DevExpress.Utils.ImageCollection
+    Friend WithEvents LayoutControlItem71 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem41 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents GridColumn21 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn22 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn23 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn24 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn25 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ctxtSebiMTFfinclmt As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem89 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leSHMobilefamilyrel As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem239 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leSHEmailfamilyrel As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem248 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leTHMobilefamilyrel As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leTHEmailfamilyrel As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem252 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem321 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtOdinAliasCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblOdinAliascode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnameofMobilerelative As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnameofMobilerelative As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtPANofMobilerelative As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblPANofMobilerelative As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtNameofEmailRelative As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtPANofEmailrelative As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnameofEmailrelative As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblPANofEmailrelative As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grcolbankoptforUPI As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents leOptofUPI As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldbankOptofupi As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkchargebrokeragecess As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkignoreofflineactivity As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkASBAClient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblchargebrokeragecess As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblignoreofflineactivity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblASBAClient As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkRemisserAccount As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblRemisserAccount As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn26 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn27 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents txtCdslPoaCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNsdlPoaCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lycntlNSDLDDPIID As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lycntlCDSLDDPIID As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lycntrCDSLPOAID As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lycntrNSDLPOACode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtNSDLDDPICode As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,52 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents ctxtmindebitcostpercperc As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblminpledgecostperc As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ntxtminunpledgecostperc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ntxtmincreditcostperc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ntxtmincreditcost As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblmincreditcost As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblminunpledgecostperc As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ntxtminunpledgecost As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblmincreditcostperc As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblminunpledgecost As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem6 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ntxtholdingcost As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblholdingcost As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem7 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents grColdpcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColdpid As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColbenac As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColexchg As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColbenacflag As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColpoaflag As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColrestrict As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColproddescrip As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColprodcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColdelete As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColdeleteflag As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColmb As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents tablddetailsgenoptIII As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtbsecustodian As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lecontractdelivery As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents grpldwapservices As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grplddeliverystatus As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblcontractdelivery As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpparticipantcode As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblbsecustodian As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtincomiingno3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtwappassword As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblwappassword As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblincomiingno3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chksebimtfallowed As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ctxtcontheaderline1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpldverificationnos As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpldcontractheader As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblcontheaderline1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpldotherdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldprioritygrade As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leldsharesdelivery As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lebilldelivery As DevExpress.XtraEditors.LookUpEdit
+End Class

@@ -1,0 +1,50 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents tbPage As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents StyleController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents tablddetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents tabpageLD As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents tabldbasicdetailsI As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpldbasicdetImaindetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtclientprefix As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldowncode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblowncode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpldbasicdetotheroptions As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblldClientPrefix As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldfirmname As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblfirmname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldterminalID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblterminalid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldbranchcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grConDebarredEntity As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwDebarredEntity As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grConFirmname As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwfirmdetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblldbranch As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ldfirmname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lddebarredentity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldfamilycode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldfamilyname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtncrcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNCRcode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilycode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grColselect As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColaccountname As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColaddress1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColaddress2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColaddress3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColcity As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColpincode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColtel1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColtel2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColstartdate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColenddate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ctxtchqprintname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbllcchqprintname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldbsewebx As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldbsewebx As DevExpress.XtraLayout.LayoutControlItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class UsrLDDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents LayoutControlItem154 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LabelControl34 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl33 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem155 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem156 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LabelControl35 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LayoutControlItem157 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem91 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem111 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem112 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem34 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents EmptySpaceItem74 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents RepositoryItemchkutiSOAbyemail As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemdpcode As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemdpid As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemIncome As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemNetworth As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemmicr As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemrtgs As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemacnumber As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemifsc As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItembankbranch As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItembenac As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemvalue As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents grConldexchbase As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwldexchbase As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn147 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn153 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn155 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn156 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolsegmentagreementdt As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents lblexchbusinessrules As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldbankdefaultmode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldbankdefaultmode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Btnldnewbank As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem202 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grColldbankdefaultmode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Repoldcashseg As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Repoldfuturesegment As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Repoldoptionsegment As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn157 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Repoldagreementdt1 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents GridColumn168 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn169 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoprodDrAmt As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+End Class

@@ -1,0 +1,50 @@
+Partial Class UsrMultiFirmDet
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents GridColumn103 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoMFbankacno As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn104 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn105 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoMFbankbranch As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn106 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoMFbankMICR As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn107 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoComboBox1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridColumn108 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoMFbankrtgs As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn109 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoMFbankIFSC As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn110 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn111 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn112 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn114 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn117 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn115 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn116 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn154 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn164 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn357 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repcbobnkMFWMSField As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridColumn305 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn113 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoChkEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents pnlMFBankDet As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl74 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lemfbankfirmedit As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl73 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents leMFBankdefaultmode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents btnMFnewbank As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblMFbankbrcode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblMFbankproduct As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblMFbankactype As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblMFbankpoa As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblMFbankacno As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblMFbankmicr As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblMFbankname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtMFbankbrcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtMFbankacno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leMFbankpoa As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leMFbankactype As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leMFbankproduct As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtMFbankmicr As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,53 @@
+Partial Class UsrMultiFirmDet
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents leMFbankname As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents XtraTbMultifirmDpDetails As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents pnlMFDPDetails As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grConMFDpDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwMFDpDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn134 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoMFDPCode As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn135 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoMFDPid As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn136 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoMFDPbenac As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn137 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn138 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn139 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ReposComboBox1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridColumn140 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn141 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn142 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn143 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn145 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn146 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn158 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn355 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repcboMFWmsField As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridColumn308 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn144 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoCheckEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents pnlMFDPDet As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl75 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lemfdpfirmedit As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblmfdpname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblMFBenaccount As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblMFDPID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblMFDPCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtMFDPID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtMFDPCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtMFBenaccount As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents XtraTbMultifirmOther As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grconmfotherdet As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwmfotherdet As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn324 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn325 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemComboBox1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridColumn326 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn327 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn328 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn329 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn330 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn331 As DevExpress.XtraGrid.Columns.GridColumn
+End Class

@@ -1,0 +1,4 @@
+Partial Class UsrNORBENODet
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class UsrNSDLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents LayoutControlItem759 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem760 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem761 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem762 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem763 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem764 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem765 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem766 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem767 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem768 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem769 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem770 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem771 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem772 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem773 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem774 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem775 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem776 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem777 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem778 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem779 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem780 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem781 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem782 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem783 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem784 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem785 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem786 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem787 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem788 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem789 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem790 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem791 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem792 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem793 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem794 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem795 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem796 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem797 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem798 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem799 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem800 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem801 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem803 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem804 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdl2ndaltemailid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl3rdaltemailid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl2ndnomname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl3rdnomname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl1stnomshareper As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl2ndnomshareper As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl3rdnomshareper As DevExpress.XtraEditors.TextEdit
+End Class

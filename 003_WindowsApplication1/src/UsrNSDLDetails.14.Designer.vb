@@ -1,0 +1,55 @@
+Partial Class UsrNSDLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents lensdlstate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lensdlforeignstate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblnsdlfoservicebranch As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlservicebranch As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lensdlservicebranch As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtnsdlgstnumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlgstno As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlservice As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ctxtnsdlchargebkcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNsdlChargeBankCode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdl1stguarRelId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl1stguarPAN As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl3rdguarRelId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl3rdguarPan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl2ndguarRelId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl2ndguarPan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblctxtnsdl1stguarRelId As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblctxtnsdl2ndguarRelId As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblctxtnsdl3rdguarRelId As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdl1stnomrelid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblctxtnsdl1stnomrelid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdl3rdnomRelid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdl2ndnomRelId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblctxtnsdl2ndnomRelId As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblctxtnsdl3rdnomRelid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lensdlbankstatus As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblnsdlbankstatus As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpDocumentReceivedDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents leNsdlNonuploadedReson As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents chkNsdlVerification As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ctxtnsdlupid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkNsdlthVerification As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkNsdlshVerification As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leNsdlthNonuploadedReson As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leNsdlshNonuploadedReson As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem12 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxtnsdlkartaaadharno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpdateofformation As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpnsdlkartadob As DevExpress.XtraEditors.DateEdit
+End Class

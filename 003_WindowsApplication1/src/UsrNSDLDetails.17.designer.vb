@@ -1,0 +1,56 @@
+Partial Class UsrNSDLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents EmptySpaceItem37 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem35 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem38 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents lemodeofoperation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem38 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lensdlcommunication As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem40 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkPMSFlag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem41 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkNSDlInsta As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem42 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem39 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents grvwnsdlfeesdetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ctxtPMSRegNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem43 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem40 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem17 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents leNSDLNomineeStatement As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblNSDLNomineeStatement As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtNSDL1stDrivingLicence As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtNSDL1stPassportOCI As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblDrivingLicence As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblNSDLPassportOCI As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtNSDL2ndNomDrivinglic As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtNSDL2ndNomPassportOCI As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbl2ndNomDrivinglic As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbl2ndNomPassportOCI As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtNSDL3rdnomDrivinglic As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbl3rdnomDrivinglic As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtNSDL3rdPassportOIC As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbl3rdpassportOCI As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leNSDLReasonBSDAmod As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LookUpEdit1 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblReasonBSDAmod As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpNSDLConsentdateBSDAoptout As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblConsentdateBSDAoptout As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leNSDL1stNomRelationship As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblNSDL1stNomRelationship As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leNSDL2ndNomRelationship As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leNSDL3rdNomRelationship As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblNSDL2ndNomRelationship As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblNSDL3rdNomRelationship As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem8 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem46 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxtNSDLReasondelayprocclosurereq As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNSDLReasondelayprocclosurereq As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup8 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LayoutControlItem44 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctxtnsdllabelidentifier1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdllabelidentifier2 As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,50 @@
+Partial Class UsrNSDLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents lblLabelIdentifire39 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtnsdllabelidentifier39 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdllabelidentifier40 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem142 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem143 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem144 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControl2 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup9 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem145 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grconnsdlholderdt As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grconnsdlnholderdetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwnsdlholderdt As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LayoutControlItem146 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem147 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup10 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControl3 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroup11 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem151 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grconnsdlnmguardian As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwnsdlnmguardian As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grconnsdlclnomineedt As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwnsdlclnomineedt As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents TabbedControlGroup1 As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents LayoutControlGroup14 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem154 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup15 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem152 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents le1stnomincapind As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem148 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents le2ndnomincapind As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem149 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents le3rdnomincapind As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem155 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup12 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtnsdlperlimforincap As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdlablimforincap As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdlnomno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents EmptySpaceItem43 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem161 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem162 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem163 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem44 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents TabbedControlGroup2 As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents LayoutControlGroup16 As DevExpress.XtraLayout.LayoutControlGroup
+End Class

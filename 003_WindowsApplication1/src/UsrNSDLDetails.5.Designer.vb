@@ -1,0 +1,49 @@
+Partial Class UsrNSDLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents lblnsdlthcity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlthname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlthpan As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlthmobile As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlthemail As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlthfatherhusband As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlthnoofauthsign As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlthaddr1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlthaddr2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem114 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlthaddr3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlthdob As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem55 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents chknsdlthaddrsameaspermnt As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem117 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chknsdlthsmsflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem118 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdlshpin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents EmptySpaceItem56 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents lblnsdlshpin As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdlthpin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlthpin As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Btnnsdlshpanverify As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem121 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Btnnsdlthpanverify As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem124 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdlthmapin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlthmapin As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem60 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents tabnsdlnomineeforeign As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtnsdlforeigncity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdlnomineecity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlforeigncity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlnomineecity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpnsdlnomineedetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpnsdlforeigndetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtnsdlnomineename As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlnomineename As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdlnomineeaddress1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlnomineeaddress1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdlnomineeaddress2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlnomineeaddress2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdlnomineeaddress3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlnomineeaddress3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdlforeignaddress1 As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,55 @@
+Partial Class UsrNSDLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents grpnsdlitsebidetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblnsdlrbirefno As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdlsebiregno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdlitdeductionstatus As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpnsdlrbidetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ddpnsdlrbiapprdt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblnsdlrbiapprdt As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpnsdlspeedeactivationdt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblnsdlspeedeactivationdt As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lensdlomittranstmt As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lensdlomitholdstmt As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblnsdlomitholdstmt As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpnsdlbillingdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lensdlomitbill As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lensdlbillingfrequency As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblnsdlbillingfrequency As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlomittranstmt As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnsdlomitbill As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grconnsdlsmsdetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwnsdlsmsdetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents EmptySpaceItem64 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents lblnsdlsmsdetails As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grconnsdlfeesdetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents lblnsdlfeesdetails As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grColnsdlfeescode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColnsdlfeesfromdate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColnsdlfeestodate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn17 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn18 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn19 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn20 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn12 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn13 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn14 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn15 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn16 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chknsdlpoaflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem19 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem86 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem87 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem4 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents DxValidationProvider1 As CCMDXValidationProvider
+    Friend WithEvents EmptySpaceItem100 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem102 As DevExpress.XtraLayout.EmptySpaceItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class UsrNSDLDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents ctxtnsdlifsccode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlifsccode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chknsdlauthoflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem105 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem109 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chknsdlcommodityflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem110 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkNsdlshAuthoflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem153 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkNsdlthAuthoflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem160 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtnsdlbankmicr As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlbankmicr As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents RepositoryItemchkutiSOAbyemail As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents ctxtnsdlgroupcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblnsdlgroupcode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ImageCollection2 As DevExpress.Utils.ImageCollection
+    Friend WithEvents chknsdlsameasldbankflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem209 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chknsdlforcorrsameasperm As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknsdlforcorrsameascorre As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem219 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem220 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn251 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents EmptySpaceItem118 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem226 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents imgNORBENOAgentMaster As DevExpress.Utils.ImageCollection
+    Friend WithEvents chknsdlbsdaflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem322 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chknsdlregssflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem333 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn320 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn303 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn307 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repochknsdlfeedel As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RadioGroup1 As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents LayoutControlItem364 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup13 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem365 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem366 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents RepositoryItemDateEdit11 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents LayoutControlGroup44 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents chknsdlshmobilefamflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknsdlshemailfamflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknsdlshreceiveannualrpt As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknsdlEstatement As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknsdlautopledge As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem545 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem546 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem547 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup46 As DevExpress.XtraLayout.LayoutControlGroup
+End Class

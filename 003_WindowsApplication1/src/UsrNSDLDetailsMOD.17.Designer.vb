@@ -1,0 +1,5 @@
+Partial Class UsrNSDLDetailsMOD
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Private WithEvents RepositoryItemDateEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+End Class

@@ -1,0 +1,4 @@
+Partial Class UsrNSDLDetailsMOD
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class

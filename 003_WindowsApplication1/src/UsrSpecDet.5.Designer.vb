@@ -1,0 +1,4 @@
+Partial Class UsrSpecDet
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class

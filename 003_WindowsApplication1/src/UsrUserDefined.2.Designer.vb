@@ -1,0 +1,4 @@
+Partial Class UsrUserDefined
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class

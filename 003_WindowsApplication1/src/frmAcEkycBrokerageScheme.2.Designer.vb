@@ -1,0 +1,60 @@
+Partial Class frmAcEkycBrokerageScheme
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents Bar3 As DevExpress.XtraBars.Bar
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar2 As DevExpress.XtraBars.Bar
+    Friend WithEvents BarDockControl11 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarDockControl12 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarDockControl13 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarDockControl14 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents stbarstatus As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem2 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents barStaticItemfrmInwardDate As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem3 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents stbarMaker As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents StyleController1 As DevExpress.XtraEditors.StyleController
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents leDpSchemeCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtSchemeCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtSchemeDesc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAmc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtOptiondesc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCurrencydesc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtDeliverydesc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtIntradaydesc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leIntraday As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leDelivery As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leOption As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leCurrency As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leMFO As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtMFOdesc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lefirmname As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem12 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem13 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem14 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem15 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents DNFillDisplay As DevExpress.XtraEditors.DataNavigator
+    Friend WithEvents imgBrokSchemeMaster As DevExpress.Utils.ImageCollection
+    Friend WithEvents lefuture As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem16 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtfuturedescription As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem17 As DevExpress.XtraLayout.LayoutControlItem
+
+    Private Event StatusChanged As StatusChangedHandler
+    Private Event RecordChanged As RecordChangedHandler
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmAddressChangeMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents RepositoryItemCheckEdit35 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit36 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit37 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit38 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit39 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit40 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit41 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit42 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit43 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit44 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents ctxtemailauthperson As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtmobileauthperson As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl101 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl100 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupControl14 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents chkcdslFamilyFlag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lecdslEmailFamily As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lecdslmobilefamily As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl102 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl103 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents RepositoryItemCheckEdit45 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit46 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit47 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents LabelControl104 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents RepositoryItemCheckEdit48 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit49 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit50 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit51 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit52 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit53 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit54 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit55 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit56 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents lecdslpermanentcountry As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtcdslpermanentstate As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents RepositoryItemCheckEdit57 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents ctxtcdslcorrstate As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents RepositoryItemCheckEdit58 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents lecdslcorrcountry As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents RepositoryItemCheckEdit59 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit60 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit61 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit62 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit63 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit64 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents leGenpermstate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtGenpermcountry As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leGencorrestate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtGencorrecountry As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents RepositoryItemCheckEdit65 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmAuditLDReports
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents imgAuditLdBankDetailsEdit As DevExpress.Utils.ImageCollection
+    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarDockControl2 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdExcel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblOperatorName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtOperatorname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents nchkOperator As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ccboReportType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents dteDateTo As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dteDateFrom As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblDateTo As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDateFrom As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkCboFreezeColumn As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents cmdColour As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdGrid As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdPrint As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cboStyleFormats As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ccboShowDetails As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents nchkReportonAll As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ImageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents pnlTop As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pnlCmd As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents FlowLayPnlCriteria As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents pnlMain As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grAuditBankDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwAuditBankDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents SplitterControl1 As DevExpress.XtraEditors.SplitterControl
+    Friend WithEvents chkcboOwnCode As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents SpreadsheetControl1 As DevExpress.XtraSpreadsheet.SpreadsheetControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ChkOnlyTranmittedClients As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents gbProduct As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gbReportOn As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gbDateCriteria As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupBox2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupBox1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grpboxClientCode As DevExpress.XtraEditors.GroupControl
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmBranchActivation
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

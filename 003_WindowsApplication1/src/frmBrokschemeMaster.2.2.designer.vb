@@ -1,0 +1,4 @@
+Partial Class frmBrokschemeMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

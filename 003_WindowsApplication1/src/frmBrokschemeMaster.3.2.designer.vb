@@ -1,0 +1,5 @@
+Partial Class frmBrokschemeMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Event frmEdit As frmEditEventHandler
+End Class

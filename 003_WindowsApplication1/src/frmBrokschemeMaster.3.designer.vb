@@ -1,0 +1,56 @@
+Partial Class frmBrokschemeMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents BarDockControl14 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents stbarstatus As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem2 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents barStaticItemfrmInwardDate As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem3 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents stbarMaker As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grconldjobbingbrokerage As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwldjobbingbrokerage As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grcoljobbexchg As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoljobbbooktype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoljobbbrokcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoljobbvalidupto As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoljobbproddesc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoljobbgroupcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoljobbprodcd As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl3 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grconlddeliverybrokerage As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwlddeliverybrokerage As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grcoldelivexchg As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivbooktype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivchargecode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivvalidupto As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repodtdeliveryvalidupto As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents grcoldelivproddesc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivgroupcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivprodcd As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents PanelControl6 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grconldturnoverbrokerage As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwldturnoverbrokerage As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grcolturnoverexchg As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolturnoverbooktype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolturnoverchargecode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolturnovervalidupto As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemDateEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents grcolturnoverproddesc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolturnovergroupcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grconldextrabrokerage As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwextrabrokerage As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grcolextraexchg As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolextrabooktype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolextrachargecode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolextravalidupto As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemDateEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents grcolextraproddesc As DevExpress.XtraGrid.Columns.GridColumn
+End Class

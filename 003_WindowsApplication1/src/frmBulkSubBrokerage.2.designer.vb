@@ -1,0 +1,51 @@
+Partial Class frmBulkSubBrokerage
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ledelivery3per As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lejobbing3per As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents leoptions1per As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lefutures1per As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ledelivery1per As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents leoptions2per As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lefutures2per As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ledelivery2per As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lejobbing2per As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ctxtsubcode2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldfirmname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents leldfirmname As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtFamilyCodeFrom As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents nchkFamilyCode As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents imgcollection As DevExpress.Utils.ImageCollection
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdexit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdsave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnTransmitInLD As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdEdit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents nchkSelectAllExch As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cmdImportClientList As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkDefaultExchange As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents ccboBranch As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents chksubrokflag4 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chksubrokflag3 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chksubrokflag1 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chksubrokflag2 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grConClientList As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwClientList As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Public WithEvents Repochkld As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents StyleController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPage1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GroupControl12 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl11 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl10 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl8 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl9 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl7 As DevExpress.XtraEditors.GroupControl
+End Class

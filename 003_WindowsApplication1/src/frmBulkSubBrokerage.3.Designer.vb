@@ -1,0 +1,50 @@
+Partial Class frmBulkSubBrokerage
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GroupControl6 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl3 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents XtraTabPage2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents lblsubbroker1name As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblsubbroker4name As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblsubbroker3name As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblsubbroker2name As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents nchkSelectAllClient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GroupControl13 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents btnBulkSelectFile As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnBulkExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnBulkImportFile As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grConMain As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwMain As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents BarMainMenu As DevExpress.XtraBars.Bar
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar3 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents lblFirm As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents leBulkfirm As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents picedit As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents hylnkSampleFile As DevExpress.XtraEditors.HyperLinkEdit
+    Friend WithEvents ctxtLDStocktrades As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldBankTrades As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtldNIFTYTrades As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtvolbrokerage4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtvolbrokerage3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtvolbrokerage2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldvolbrokerage1 As System.Windows.Forms.Label
+    Friend WithEvents ctxtvolbrokerage1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldvolbrokerage4 As System.Windows.Forms.Label
+    Friend WithEvents lblldvolbrokerage3 As System.Windows.Forms.Label
+    Friend WithEvents lblldvolbrokerage2 As System.Windows.Forms.Label
+    Friend WithEvents ctxtldslbmtrade As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents leslbm4per As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl52 As DevExpress.XtraEditors.LabelControl
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmclmastinst
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents grvwldproductinformation As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn15 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn16 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemLookUpEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents GridColumn17 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn18 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn19 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn20 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn21 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemTextEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents LayoutControlGroup21 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpldsegmentinformation As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup22 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblldproductinformation As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem16 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxtDisplaybranchcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem28 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldIVRCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem98 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem10 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem12 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxttelephone1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem33 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtClientCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblformcode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents DxValidationProvider1 As CCMDXValidationProvider
+    Friend WithEvents chkGenSameasCorr As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem34 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem26 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem18 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxtcorrSTDno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem99 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Btnsetdummysetting As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ctxtDummyClientcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents CcmdxValidationProvider1 As CCMDXValidationProvider
+    Friend WithEvents lblformcode1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem100 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem4 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents chkntdsonbrokerage As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem101 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkShowInclGSTVal As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SimpleLabelItem27 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem102 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn30 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn31 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn32 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents SimpleLabelItem29 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents chkldpassonlotbrok As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem103 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn33 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn34 As DevExpress.XtraGrid.Columns.GridColumn
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmClientBrokUpdation
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmClientBrokUpdation
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents tbpagecytevo As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl6 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl3 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grconldturnoverbrokerage As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwldturnoverbrokerage As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grconlddeliverybrokerage As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwlddeliverybrokerage As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grconldextrabrokerage As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwextrabrokerage As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn22 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn23 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn24 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn25 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn26 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn27 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn28 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivexchg As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivbooktype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivchargecode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivvalidupto As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivproddesc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivgroupcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoldelivprodcd As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolextraexchg As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolextrabooktype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolextrachargecode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolextravalidupto As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolextraproddesc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolextragroupcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolextraprodcd As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Repoldclosuredt As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents RepositoryItemDateEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repodtdeliveryvalidupto As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents RepositoryItemDateEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents grcolturnoverexchg As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolturnoverbooktype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolturnoverchargecode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolturnovervalidupto As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolturnoverproddesc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolturnovergroupcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolturnoverprodcd As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar2 As DevExpress.XtraBars.Bar
+    Friend WithEvents Bar3 As DevExpress.XtraBars.Bar
+    Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents stbarstatus As DevExpress.XtraBars.BarStaticItem
+End Class

@@ -1,0 +1,1264 @@
+Partial Class frmClientReTransmit
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmClientReTransmit))
+        Me.stccLabelController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.imgVerifyClientDetails = New DevExpress.Utils.ImageCollection(Me.components)
+        Me.DxErrorProvider = New DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider(Me.components)
+        Me.leAcctType = New DevExpress.XtraEditors.LookUpEdit()
+        Me.DxValidationProvider = New DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider(Me.components)
+        Me.lblRecordsTransmitted = New DevExpress.XtraEditors.LabelControl()
+        Me.lblTotalRecords = New DevExpress.XtraEditors.LabelControl()
+        Me.XtraTabControl1 = New DevExpress.XtraTab.XtraTabControl()
+        Me.XtraTabPage1 = New DevExpress.XtraTab.XtraTabPage()
+        Me.GrConLDBackOffice = New DevExpress.XtraGrid.GridControl()
+        Me.GrVwLDBackOffice = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.CLDCLIENTCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CTERMINALID = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn2 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CBRANCHCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CFAMILYCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CSUBCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn1 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.NCOMMONCLIENTNUMBER = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CMAKER = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridView3 = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.XtraTabPage2 = New DevExpress.XtraTab.XtraTabPage()
+        Me.GrConLDCDSL = New DevExpress.XtraGrid.GridControl()
+        Me.GrVwLDCDSL = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.CCDSLCLIENTCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn3 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CCDSLSTATUS = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CCDSLSUBSTATUS = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CCDSLCUSTOMERCATEGORY = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.DCDSLACCOUNTOPENINGDATE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CCDSLCDSLBRANCHCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CCDSLCDSLFAMILYCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridView5 = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.XtraTabPage3 = New DevExpress.XtraTab.XtraTabPage()
+        Me.GrConLDNSDL = New DevExpress.XtraGrid.GridControl()
+        Me.GrVwLDNSDL = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.CNSDLCLIENTCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn4 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CNSDLSTATUS = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CNSDLSUBSTATUS = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CNSDLCUSTOMERCATEGORY = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.DNSDLACCOUNTOPENINGDATE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CNSDLBRANCHCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CNSDLFAMILYCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridView4 = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.grpCDSLPOASignature = New DevExpress.XtraEditors.GroupControl()
+        Me.picPOASignature = New DevExpress.XtraEditors.PictureEdit()
+        Me.grpCDSLAccountSignature = New DevExpress.XtraEditors.GroupControl()
+        Me.picCDSLBoSignature = New DevExpress.XtraEditors.PictureEdit()
+        Me.picNSDLBoSignature = New DevExpress.XtraEditors.PictureEdit()
+        Me.lblAccountType = New DevExpress.XtraEditors.LabelControl()
+        Me.lblfromdt = New DevExpress.XtraEditors.LabelControl()
+        Me.lbltodt = New DevExpress.XtraEditors.LabelControl()
+        Me.PanelControl1 = New DevExpress.XtraEditors.PanelControl()
+        Me.ddptodt = New DevExpress.XtraEditors.DateEdit()
+        Me.ddpfromdt = New DevExpress.XtraEditors.DateEdit()
+        Me.cmdExit = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdExcel = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdSave = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdRefresh = New DevExpress.XtraEditors.SimpleButton()
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
+        Me.ctxtMaker = New DevExpress.XtraEditors.TextEdit()
+        Me.PanelControl2 = New DevExpress.XtraEditors.PanelControl()
+        Me.PanelControl3 = New DevExpress.XtraEditors.PanelControl()
+        Me.PanelControl5 = New DevExpress.XtraEditors.PanelControl()
+        Me.SplitContainerControl1 = New DevExpress.XtraEditors.SplitContainerControl()
+        Me.PanelControl4 = New DevExpress.XtraEditors.PanelControl()
+        Me.grConReTransmit = New DevExpress.XtraGrid.GridControl()
+        Me.grVwReTransmit = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.CCLIENTCODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CCLIENTNAME = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.CCHK1 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RepositoryTransmit = New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
+        Me.Status = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.commonno = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Actype = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Tdate = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn6 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn5 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridView2 = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.PanelControl6 = New DevExpress.XtraEditors.PanelControl()
+        Me.PanelControl7 = New DevExpress.XtraEditors.PanelControl()
+        CType(Me.stccLabelController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imgVerifyClientDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DxErrorProvider, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leAcctType.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DxValidationProvider, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.XtraTabControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.XtraTabControl1.SuspendLayout()
+        Me.XtraTabPage1.SuspendLayout()
+        CType(Me.GrConLDBackOffice, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GrVwLDBackOffice, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView3, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.XtraTabPage2.SuspendLayout()
+        CType(Me.GrConLDCDSL, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GrVwLDCDSL, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView5, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.XtraTabPage3.SuspendLayout()
+        CType(Me.GrConLDNSDL, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GrVwLDNSDL, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grpCDSLPOASignature, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpCDSLPOASignature.SuspendLayout()
+        CType(Me.picPOASignature.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grpCDSLAccountSignature, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpCDSLAccountSignature.SuspendLayout()
+        CType(Me.picCDSLBoSignature.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picNSDLBoSignature.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl1.SuspendLayout()
+        CType(Me.ddptodt.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ddptodt.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ddpfromdt.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ddpfromdt.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtMaker.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl2.SuspendLayout()
+        CType(Me.PanelControl3, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl3.SuspendLayout()
+        CType(Me.PanelControl5, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl5.SuspendLayout()
+        CType(Me.SplitContainerControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SplitContainerControl1.SuspendLayout()
+        CType(Me.PanelControl4, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl4.SuspendLayout()
+        CType(Me.grConReTransmit, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grVwReTransmit, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryTransmit, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl6, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl6.SuspendLayout()
+        CType(Me.PanelControl7, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl7.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'stccLabelController
+        '
+        Me.stccLabelController.Appearance.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.Appearance.Options.UseFont = True
+        Me.stccLabelController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.stccLabelController.AppearanceDisabled.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.stccLabelController.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.stccLabelController.AppearanceDisabled.Options.UseBackColor = True
+        Me.stccLabelController.AppearanceDisabled.Options.UseFont = True
+        Me.stccLabelController.AppearanceDisabled.Options.UseForeColor = True
+        Me.stccLabelController.AppearanceDropDown.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.stccLabelController.AppearanceDropDown.Options.UseFont = True
+        Me.stccLabelController.AppearanceDropDownHeader.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.stccLabelController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.stccLabelController.AppearanceFocused.BackColor = System.Drawing.SystemColors.Info
+        Me.stccLabelController.AppearanceFocused.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceFocused.Options.UseBackColor = True
+        Me.stccLabelController.AppearanceFocused.Options.UseFont = True
+        Me.stccLabelController.AppearanceReadOnly.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.stccLabelController.AppearanceReadOnly.Options.UseFont = True
+        '
+        'imgVerifyClientDetails
+        '
+        Me.imgVerifyClientDetails.ImageSize = New System.Drawing.Size(24, 24)
+        Me.imgVerifyClientDetails.ImageStream = CType(resources.GetObject("imgVerifyClientDetails.ImageStream"), DevExpress.Utils.ImageCollectionStreamer)
+        Me.imgVerifyClientDetails.Images.SetKeyName(0, "Warning")
+        Me.imgVerifyClientDetails.Images.SetKeyName(1, "5380916_16.png")
+        Me.imgVerifyClientDetails.Images.SetKeyName(2, "Error")
+        Me.imgVerifyClientDetails.Images.SetKeyName(3, "5380955_16.png")
+        Me.imgVerifyClientDetails.Images.SetKeyName(4, "Information")
+        Me.imgVerifyClientDetails.Images.SetKeyName(5, "Advanced2")
+        '
+        'DxErrorProvider
+        '
+        Me.DxErrorProvider.ContainerControl = Me
+        '
+        'leAcctType
+        '
+        Me.leAcctType.EnterMoveNextControl = True
+        Me.DxErrorProvider.SetIconAlignment(Me.leAcctType, System.Windows.Forms.ErrorIconAlignment.MiddleRight)
+        Me.DxValidationProvider.SetIconAlignment(Me.leAcctType, System.Windows.Forms.ErrorIconAlignment.MiddleRight)
+        Me.leAcctType.Location = New System.Drawing.Point(68, 5)
+        Me.leAcctType.Margin = New System.Windows.Forms.Padding(2)
+        Me.leAcctType.Name = "leAcctType"
+        Me.leAcctType.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leAcctType.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CDESCRIPTION", "Type", 200, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default]), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CACCOUNTTYPE", "cCode")})
+        Me.leAcctType.Properties.DisplayMember = "CDESCRIPTION"
+        Me.leAcctType.Properties.NullText = ""
+        Me.leAcctType.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leAcctType.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
+        Me.leAcctType.Properties.ValueMember = "CACCOUNTTYPE"
+        Me.leAcctType.Size = New System.Drawing.Size(172, 22)
+        Me.leAcctType.StyleController = Me.stccLabelController
+        Me.leAcctType.TabIndex = 300
+        '
+        'DxValidationProvider
+        '
+        Me.DxValidationProvider.ValidationMode = DevExpress.XtraEditors.DXErrorProvider.ValidationMode.Manual
+        '
+        'lblRecordsTransmitted
+        '
+        Me.lblRecordsTransmitted.Location = New System.Drawing.Point(7, 34)
+        Me.lblRecordsTransmitted.Margin = New System.Windows.Forms.Padding(2)
+        Me.lblRecordsTransmitted.Name = "lblRecordsTransmitted"
+        Me.lblRecordsTransmitted.Size = New System.Drawing.Size(133, 16)
+        Me.lblRecordsTransmitted.StyleController = Me.stccLabelController
+        Me.lblRecordsTransmitted.TabIndex = 289
+        Me.lblRecordsTransmitted.Text = "Records Transmitted"
+        '
+        'lblTotalRecords
+        '
+        Me.lblTotalRecords.Location = New System.Drawing.Point(7, 11)
+        Me.lblTotalRecords.Margin = New System.Windows.Forms.Padding(2)
+        Me.lblTotalRecords.Name = "lblTotalRecords"
+        Me.lblTotalRecords.Size = New System.Drawing.Size(90, 16)
+        Me.lblTotalRecords.StyleController = Me.stccLabelController
+        Me.lblTotalRecords.TabIndex = 290
+        Me.lblTotalRecords.Text = "Total Records"
+        '
+        'XtraTabControl1
+        '
+        Me.XtraTabControl1.AppearancePage.Header.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.XtraTabControl1.AppearancePage.Header.Options.UseFont = True
+        Me.XtraTabControl1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.XtraTabControl1.Location = New System.Drawing.Point(0, 372)
+        Me.XtraTabControl1.Margin = New System.Windows.Forms.Padding(2)
+        Me.XtraTabControl1.Name = "XtraTabControl1"
+        Me.XtraTabControl1.SelectedTabPage = Me.XtraTabPage1
+        Me.XtraTabControl1.Size = New System.Drawing.Size(1067, 223)
+        Me.XtraTabControl1.TabIndex = 296
+        Me.XtraTabControl1.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.XtraTabPage1, Me.XtraTabPage2, Me.XtraTabPage3})
+        '
+        'XtraTabPage1
+        '
+        Me.XtraTabPage1.Controls.Add(Me.GrConLDBackOffice)
+        Me.XtraTabPage1.Margin = New System.Windows.Forms.Padding(2)
+        Me.XtraTabPage1.Name = "XtraTabPage1"
+        Me.XtraTabPage1.Size = New System.Drawing.Size(1061, 194)
+        Me.XtraTabPage1.Text = "LD-Back Office"
+        '
+        'GrConLDBackOffice
+        '
+        Me.GrConLDBackOffice.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GrConLDBackOffice.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(2)
+        Me.GrConLDBackOffice.Location = New System.Drawing.Point(0, 0)
+        Me.GrConLDBackOffice.MainView = Me.GrVwLDBackOffice
+        Me.GrConLDBackOffice.Margin = New System.Windows.Forms.Padding(2)
+        Me.GrConLDBackOffice.Name = "GrConLDBackOffice"
+        Me.GrConLDBackOffice.Size = New System.Drawing.Size(1061, 194)
+        Me.GrConLDBackOffice.TabIndex = 259
+        Me.GrConLDBackOffice.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GrVwLDBackOffice, Me.GridView3})
+        '
+        'GrVwLDBackOffice
+        '
+        Me.GrVwLDBackOffice.ColumnPanelRowHeight = 30
+        Me.GrVwLDBackOffice.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.CLDCLIENTCODE, Me.CTERMINALID, Me.GridColumn2, Me.CBRANCHCODE, Me.CFAMILYCODE, Me.CSUBCODE, Me.GridColumn1, Me.NCOMMONCLIENTNUMBER, Me.CMAKER})
+        Me.GrVwLDBackOffice.GridControl = Me.GrConLDBackOffice
+        Me.GrVwLDBackOffice.Name = "GrVwLDBackOffice"
+        Me.GrVwLDBackOffice.OptionsDetail.AutoZoomDetail = True
+        Me.GrVwLDBackOffice.OptionsMenu.EnableColumnMenu = False
+        Me.GrVwLDBackOffice.OptionsPrint.AutoWidth = False
+        Me.GrVwLDBackOffice.OptionsView.ColumnAutoWidth = False
+        Me.GrVwLDBackOffice.OptionsView.ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
+        Me.GrVwLDBackOffice.OptionsView.ShowGroupPanel = False
+        '
+        'CLDCLIENTCODE
+        '
+        Me.CLDCLIENTCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CLDCLIENTCODE.AppearanceCell.Options.UseFont = True
+        Me.CLDCLIENTCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CLDCLIENTCODE.AppearanceHeader.Options.UseFont = True
+        Me.CLDCLIENTCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CLDCLIENTCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CLDCLIENTCODE.Caption = "Client Code"
+        Me.CLDCLIENTCODE.FieldName = "CCLIENTCODE"
+        Me.CLDCLIENTCODE.Name = "CLDCLIENTCODE"
+        Me.CLDCLIENTCODE.OptionsFilter.AllowFilter = False
+        Me.CLDCLIENTCODE.Visible = True
+        Me.CLDCLIENTCODE.VisibleIndex = 0
+        Me.CLDCLIENTCODE.Width = 117
+        '
+        'CTERMINALID
+        '
+        Me.CTERMINALID.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CTERMINALID.AppearanceCell.Options.UseFont = True
+        Me.CTERMINALID.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CTERMINALID.AppearanceHeader.Options.UseFont = True
+        Me.CTERMINALID.AppearanceHeader.Options.UseTextOptions = True
+        Me.CTERMINALID.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CTERMINALID.Caption = "Terminal Code"
+        Me.CTERMINALID.FieldName = "CTERMINALID"
+        Me.CTERMINALID.Name = "CTERMINALID"
+        Me.CTERMINALID.OptionsFilter.AllowFilter = False
+        Me.CTERMINALID.Visible = True
+        Me.CTERMINALID.VisibleIndex = 1
+        Me.CTERMINALID.Width = 130
+        '
+        'GridColumn2
+        '
+        Me.GridColumn2.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.GridColumn2.AppearanceCell.Options.UseFont = True
+        Me.GridColumn2.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.GridColumn2.AppearanceHeader.Options.UseFont = True
+        Me.GridColumn2.Caption = "Relation Code"
+        Me.GridColumn2.FieldName = "Nrel"
+        Me.GridColumn2.Name = "GridColumn2"
+        Me.GridColumn2.Visible = True
+        Me.GridColumn2.VisibleIndex = 2
+        Me.GridColumn2.Width = 100
+        '
+        'CBRANCHCODE
+        '
+        Me.CBRANCHCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CBRANCHCODE.AppearanceCell.Options.UseFont = True
+        Me.CBRANCHCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CBRANCHCODE.AppearanceHeader.Options.UseFont = True
+        Me.CBRANCHCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CBRANCHCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CBRANCHCODE.Caption = "Branch Code"
+        Me.CBRANCHCODE.FieldName = "CBRANCHCODE"
+        Me.CBRANCHCODE.Name = "CBRANCHCODE"
+        Me.CBRANCHCODE.OptionsFilter.AllowFilter = False
+        Me.CBRANCHCODE.Visible = True
+        Me.CBRANCHCODE.VisibleIndex = 3
+        '
+        'CFAMILYCODE
+        '
+        Me.CFAMILYCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CFAMILYCODE.AppearanceCell.Options.UseFont = True
+        Me.CFAMILYCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CFAMILYCODE.AppearanceHeader.Options.UseFont = True
+        Me.CFAMILYCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CFAMILYCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CFAMILYCODE.Caption = "Family Code"
+        Me.CFAMILYCODE.FieldName = "CFAMILYCODE"
+        Me.CFAMILYCODE.Name = "CFAMILYCODE"
+        Me.CFAMILYCODE.OptionsFilter.AllowFilter = False
+        Me.CFAMILYCODE.Visible = True
+        Me.CFAMILYCODE.VisibleIndex = 4
+        Me.CFAMILYCODE.Width = 115
+        '
+        'CSUBCODE
+        '
+        Me.CSUBCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CSUBCODE.AppearanceCell.Options.UseFont = True
+        Me.CSUBCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CSUBCODE.AppearanceHeader.Options.UseFont = True
+        Me.CSUBCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CSUBCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CSUBCODE.Caption = "Sub Code"
+        Me.CSUBCODE.FieldName = "CSUBCODE"
+        Me.CSUBCODE.Name = "CSUBCODE"
+        Me.CSUBCODE.OptionsFilter.AllowFilter = False
+        Me.CSUBCODE.Visible = True
+        Me.CSUBCODE.VisibleIndex = 5
+        Me.CSUBCODE.Width = 105
+        '
+        'GridColumn1
+        '
+        Me.GridColumn1.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.GridColumn1.AppearanceCell.Options.UseFont = True
+        Me.GridColumn1.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.GridColumn1.AppearanceHeader.Options.UseFont = True
+        Me.GridColumn1.Caption = "Client Code"
+        Me.GridColumn1.FieldName = "CCLIENTCODE"
+        Me.GridColumn1.Name = "GridColumn1"
+        Me.GridColumn1.Visible = True
+        Me.GridColumn1.VisibleIndex = 6
+        Me.GridColumn1.Width = 113
+        '
+        'NCOMMONCLIENTNUMBER
+        '
+        Me.NCOMMONCLIENTNUMBER.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.NCOMMONCLIENTNUMBER.AppearanceCell.Options.UseFont = True
+        Me.NCOMMONCLIENTNUMBER.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.NCOMMONCLIENTNUMBER.AppearanceHeader.Options.UseFont = True
+        Me.NCOMMONCLIENTNUMBER.AppearanceHeader.Options.UseTextOptions = True
+        Me.NCOMMONCLIENTNUMBER.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.NCOMMONCLIENTNUMBER.Caption = "CommonClientNumber"
+        Me.NCOMMONCLIENTNUMBER.FieldName = "NCOMMONCLIENTNUMBER"
+        Me.NCOMMONCLIENTNUMBER.Name = "NCOMMONCLIENTNUMBER"
+        Me.NCOMMONCLIENTNUMBER.OptionsFilter.AllowFilter = False
+        Me.NCOMMONCLIENTNUMBER.Visible = True
+        Me.NCOMMONCLIENTNUMBER.VisibleIndex = 7
+        Me.NCOMMONCLIENTNUMBER.Width = 158
+        '
+        'CMAKER
+        '
+        Me.CMAKER.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CMAKER.AppearanceCell.Options.UseFont = True
+        Me.CMAKER.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CMAKER.AppearanceHeader.Options.UseFont = True
+        Me.CMAKER.AppearanceHeader.Options.UseTextOptions = True
+        Me.CMAKER.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CMAKER.Caption = "Maker"
+        Me.CMAKER.FieldName = "CMAKER"
+        Me.CMAKER.Name = "CMAKER"
+        Me.CMAKER.OptionsFilter.AllowFilter = False
+        Me.CMAKER.Visible = True
+        Me.CMAKER.VisibleIndex = 8
+        Me.CMAKER.Width = 159
+        '
+        'GridView3
+        '
+        Me.GridView3.GridControl = Me.GrConLDBackOffice
+        Me.GridView3.Name = "GridView3"
+        Me.GridView3.VertScrollVisibility = DevExpress.XtraGrid.Views.Base.ScrollVisibility.Never
+        '
+        'XtraTabPage2
+        '
+        Me.XtraTabPage2.Controls.Add(Me.GrConLDCDSL)
+        Me.XtraTabPage2.Margin = New System.Windows.Forms.Padding(2)
+        Me.XtraTabPage2.Name = "XtraTabPage2"
+        Me.XtraTabPage2.Size = New System.Drawing.Size(1061, 194)
+        Me.XtraTabPage2.Text = "LD-Depository(CDSL)"
+        '
+        'GrConLDCDSL
+        '
+        Me.GrConLDCDSL.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GrConLDCDSL.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(2)
+        Me.GrConLDCDSL.Location = New System.Drawing.Point(0, 0)
+        Me.GrConLDCDSL.MainView = Me.GrVwLDCDSL
+        Me.GrConLDCDSL.Margin = New System.Windows.Forms.Padding(2)
+        Me.GrConLDCDSL.Name = "GrConLDCDSL"
+        Me.GrConLDCDSL.Size = New System.Drawing.Size(1061, 194)
+        Me.GrConLDCDSL.TabIndex = 260
+        Me.GrConLDCDSL.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GrVwLDCDSL, Me.GridView5})
+        '
+        'GrVwLDCDSL
+        '
+        Me.GrVwLDCDSL.ColumnPanelRowHeight = 30
+        Me.GrVwLDCDSL.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.CCDSLCLIENTCODE, Me.GridColumn3, Me.CCDSLSTATUS, Me.CCDSLSUBSTATUS, Me.CCDSLCUSTOMERCATEGORY, Me.DCDSLACCOUNTOPENINGDATE, Me.CCDSLCDSLBRANCHCODE, Me.CCDSLCDSLFAMILYCODE})
+        Me.GrVwLDCDSL.GridControl = Me.GrConLDCDSL
+        Me.GrVwLDCDSL.Name = "GrVwLDCDSL"
+        Me.GrVwLDCDSL.OptionsDetail.AutoZoomDetail = True
+        Me.GrVwLDCDSL.OptionsPrint.AutoWidth = False
+        Me.GrVwLDCDSL.OptionsView.ColumnAutoWidth = False
+        Me.GrVwLDCDSL.OptionsView.ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
+        Me.GrVwLDCDSL.OptionsView.ShowGroupPanel = False
+        '
+        'CCDSLCLIENTCODE
+        '
+        Me.CCDSLCLIENTCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLCLIENTCODE.AppearanceCell.Options.UseFont = True
+        Me.CCDSLCLIENTCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLCLIENTCODE.AppearanceHeader.Options.UseFont = True
+        Me.CCDSLCLIENTCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CCDSLCLIENTCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CCDSLCLIENTCODE.Caption = "Client Code"
+        Me.CCDSLCLIENTCODE.FieldName = "CCLIENTCODE"
+        Me.CCDSLCLIENTCODE.Name = "CCDSLCLIENTCODE"
+        Me.CCDSLCLIENTCODE.OptionsFilter.AllowFilter = False
+        Me.CCDSLCLIENTCODE.Visible = True
+        Me.CCDSLCLIENTCODE.VisibleIndex = 0
+        Me.CCDSLCLIENTCODE.Width = 122
+        '
+        'GridColumn3
+        '
+        Me.GridColumn3.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.GridColumn3.AppearanceCell.Options.UseFont = True
+        Me.GridColumn3.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.GridColumn3.AppearanceHeader.Options.UseFont = True
+        Me.GridColumn3.Caption = "DepId"
+        Me.GridColumn3.FieldName = "NCOMMONCLIENTNUMBER"
+        Me.GridColumn3.Name = "GridColumn3"
+        Me.GridColumn3.Visible = True
+        Me.GridColumn3.VisibleIndex = 1
+        Me.GridColumn3.Width = 100
+        '
+        'CCDSLSTATUS
+        '
+        Me.CCDSLSTATUS.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLSTATUS.AppearanceCell.Options.UseFont = True
+        Me.CCDSLSTATUS.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLSTATUS.AppearanceHeader.Options.UseFont = True
+        Me.CCDSLSTATUS.AppearanceHeader.Options.UseTextOptions = True
+        Me.CCDSLSTATUS.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CCDSLSTATUS.Caption = "Status"
+        Me.CCDSLSTATUS.FieldName = "CONUSTATUS"
+        Me.CCDSLSTATUS.Name = "CCDSLSTATUS"
+        Me.CCDSLSTATUS.OptionsFilter.AllowFilter = False
+        Me.CCDSLSTATUS.Visible = True
+        Me.CCDSLSTATUS.VisibleIndex = 2
+        Me.CCDSLSTATUS.Width = 133
+        '
+        'CCDSLSUBSTATUS
+        '
+        Me.CCDSLSUBSTATUS.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLSUBSTATUS.AppearanceCell.Options.UseFont = True
+        Me.CCDSLSUBSTATUS.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLSUBSTATUS.AppearanceHeader.Options.UseFont = True
+        Me.CCDSLSUBSTATUS.AppearanceHeader.Options.UseTextOptions = True
+        Me.CCDSLSUBSTATUS.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CCDSLSUBSTATUS.Caption = "SubStatus"
+        Me.CCDSLSUBSTATUS.FieldName = "CSUBSTATUS"
+        Me.CCDSLSUBSTATUS.Name = "CCDSLSUBSTATUS"
+        Me.CCDSLSUBSTATUS.OptionsFilter.AllowFilter = False
+        Me.CCDSLSUBSTATUS.Visible = True
+        Me.CCDSLSUBSTATUS.VisibleIndex = 3
+        Me.CCDSLSUBSTATUS.Width = 151
+        '
+        'CCDSLCUSTOMERCATEGORY
+        '
+        Me.CCDSLCUSTOMERCATEGORY.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLCUSTOMERCATEGORY.AppearanceCell.Options.UseFont = True
+        Me.CCDSLCUSTOMERCATEGORY.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLCUSTOMERCATEGORY.AppearanceHeader.Options.UseFont = True
+        Me.CCDSLCUSTOMERCATEGORY.AppearanceHeader.Options.UseTextOptions = True
+        Me.CCDSLCUSTOMERCATEGORY.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CCDSLCUSTOMERCATEGORY.Caption = "Category"
+        Me.CCDSLCUSTOMERCATEGORY.FieldName = "CCUSTOMERCATEGORY"
+        Me.CCDSLCUSTOMERCATEGORY.Name = "CCDSLCUSTOMERCATEGORY"
+        Me.CCDSLCUSTOMERCATEGORY.OptionsFilter.AllowFilter = False
+        Me.CCDSLCUSTOMERCATEGORY.Visible = True
+        Me.CCDSLCUSTOMERCATEGORY.VisibleIndex = 4
+        Me.CCDSLCUSTOMERCATEGORY.Width = 130
+        '
+        'DCDSLACCOUNTOPENINGDATE
+        '
+        Me.DCDSLACCOUNTOPENINGDATE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.DCDSLACCOUNTOPENINGDATE.AppearanceCell.Options.UseFont = True
+        Me.DCDSLACCOUNTOPENINGDATE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.DCDSLACCOUNTOPENINGDATE.AppearanceHeader.Options.UseFont = True
+        Me.DCDSLACCOUNTOPENINGDATE.AppearanceHeader.Options.UseTextOptions = True
+        Me.DCDSLACCOUNTOPENINGDATE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.DCDSLACCOUNTOPENINGDATE.Caption = "OpeningDate"
+        Me.DCDSLACCOUNTOPENINGDATE.FieldName = "DACCOUNTOPENINGDATE"
+        Me.DCDSLACCOUNTOPENINGDATE.Name = "DCDSLACCOUNTOPENINGDATE"
+        Me.DCDSLACCOUNTOPENINGDATE.OptionsFilter.AllowFilter = False
+        Me.DCDSLACCOUNTOPENINGDATE.Visible = True
+        Me.DCDSLACCOUNTOPENINGDATE.VisibleIndex = 5
+        Me.DCDSLACCOUNTOPENINGDATE.Width = 141
+        '
+        'CCDSLCDSLBRANCHCODE
+        '
+        Me.CCDSLCDSLBRANCHCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLCDSLBRANCHCODE.AppearanceCell.Options.UseFont = True
+        Me.CCDSLCDSLBRANCHCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLCDSLBRANCHCODE.AppearanceHeader.Options.UseFont = True
+        Me.CCDSLCDSLBRANCHCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CCDSLCDSLBRANCHCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CCDSLCDSLBRANCHCODE.Caption = "CDSLBranchCode"
+        Me.CCDSLCDSLBRANCHCODE.FieldName = "CBRANCHCODE"
+        Me.CCDSLCDSLBRANCHCODE.Name = "CCDSLCDSLBRANCHCODE"
+        Me.CCDSLCDSLBRANCHCODE.OptionsFilter.AllowFilter = False
+        Me.CCDSLCDSLBRANCHCODE.Visible = True
+        Me.CCDSLCDSLBRANCHCODE.VisibleIndex = 6
+        Me.CCDSLCDSLBRANCHCODE.Width = 153
+        '
+        'CCDSLCDSLFAMILYCODE
+        '
+        Me.CCDSLCDSLFAMILYCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLCDSLFAMILYCODE.AppearanceCell.Options.UseFont = True
+        Me.CCDSLCDSLFAMILYCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCDSLCDSLFAMILYCODE.AppearanceHeader.Options.UseFont = True
+        Me.CCDSLCDSLFAMILYCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CCDSLCDSLFAMILYCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CCDSLCDSLFAMILYCODE.Caption = "CDSLFamilyCode"
+        Me.CCDSLCDSLFAMILYCODE.FieldName = "CFAMILYCODE"
+        Me.CCDSLCDSLFAMILYCODE.Name = "CCDSLCDSLFAMILYCODE"
+        Me.CCDSLCDSLFAMILYCODE.OptionsFilter.AllowFilter = False
+        Me.CCDSLCDSLFAMILYCODE.Visible = True
+        Me.CCDSLCDSLFAMILYCODE.VisibleIndex = 7
+        Me.CCDSLCDSLFAMILYCODE.Width = 141
+        '
+        'GridView5
+        '
+        Me.GridView5.GridControl = Me.GrConLDCDSL
+        Me.GridView5.Name = "GridView5"
+        Me.GridView5.VertScrollVisibility = DevExpress.XtraGrid.Views.Base.ScrollVisibility.Never
+        '
+        'XtraTabPage3
+        '
+        Me.XtraTabPage3.Controls.Add(Me.GrConLDNSDL)
+        Me.XtraTabPage3.Margin = New System.Windows.Forms.Padding(2)
+        Me.XtraTabPage3.Name = "XtraTabPage3"
+        Me.XtraTabPage3.Size = New System.Drawing.Size(1061, 194)
+        Me.XtraTabPage3.Text = "LD-Depository(NSDL)"
+        '
+        'GrConLDNSDL
+        '
+        Me.GrConLDNSDL.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GrConLDNSDL.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(2)
+        Me.GrConLDNSDL.Location = New System.Drawing.Point(0, 0)
+        Me.GrConLDNSDL.MainView = Me.GrVwLDNSDL
+        Me.GrConLDNSDL.Margin = New System.Windows.Forms.Padding(2)
+        Me.GrConLDNSDL.Name = "GrConLDNSDL"
+        Me.GrConLDNSDL.Size = New System.Drawing.Size(1061, 194)
+        Me.GrConLDNSDL.TabIndex = 261
+        Me.GrConLDNSDL.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GrVwLDNSDL, Me.GridView4})
+        '
+        'GrVwLDNSDL
+        '
+        Me.GrVwLDNSDL.ColumnPanelRowHeight = 30
+        Me.GrVwLDNSDL.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.CNSDLCLIENTCODE, Me.GridColumn4, Me.CNSDLSTATUS, Me.CNSDLSUBSTATUS, Me.CNSDLCUSTOMERCATEGORY, Me.DNSDLACCOUNTOPENINGDATE, Me.CNSDLBRANCHCODE, Me.CNSDLFAMILYCODE})
+        Me.GrVwLDNSDL.GridControl = Me.GrConLDNSDL
+        Me.GrVwLDNSDL.Name = "GrVwLDNSDL"
+        Me.GrVwLDNSDL.OptionsDetail.AutoZoomDetail = True
+        Me.GrVwLDNSDL.OptionsPrint.AutoWidth = False
+        Me.GrVwLDNSDL.OptionsView.ColumnAutoWidth = False
+        Me.GrVwLDNSDL.OptionsView.ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
+        Me.GrVwLDNSDL.OptionsView.ShowGroupPanel = False
+        '
+        'CNSDLCLIENTCODE
+        '
+        Me.CNSDLCLIENTCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLCLIENTCODE.AppearanceCell.Options.UseFont = True
+        Me.CNSDLCLIENTCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLCLIENTCODE.AppearanceHeader.Options.UseFont = True
+        Me.CNSDLCLIENTCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CNSDLCLIENTCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CNSDLCLIENTCODE.Caption = "Client Code"
+        Me.CNSDLCLIENTCODE.FieldName = "CCLIENTCODE"
+        Me.CNSDLCLIENTCODE.Name = "CNSDLCLIENTCODE"
+        Me.CNSDLCLIENTCODE.OptionsFilter.AllowFilter = False
+        Me.CNSDLCLIENTCODE.Visible = True
+        Me.CNSDLCLIENTCODE.VisibleIndex = 0
+        Me.CNSDLCLIENTCODE.Width = 110
+        '
+        'GridColumn4
+        '
+        Me.GridColumn4.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridColumn4.AppearanceCell.Options.UseFont = True
+        Me.GridColumn4.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridColumn4.AppearanceHeader.Options.UseFont = True
+        Me.GridColumn4.Caption = "DepID"
+        Me.GridColumn4.FieldName = "NCOMMONCLIENTNUMBER"
+        Me.GridColumn4.Name = "GridColumn4"
+        Me.GridColumn4.Visible = True
+        Me.GridColumn4.VisibleIndex = 1
+        Me.GridColumn4.Width = 100
+        '
+        'CNSDLSTATUS
+        '
+        Me.CNSDLSTATUS.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLSTATUS.AppearanceCell.Options.UseFont = True
+        Me.CNSDLSTATUS.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLSTATUS.AppearanceHeader.Options.UseFont = True
+        Me.CNSDLSTATUS.AppearanceHeader.Options.UseTextOptions = True
+        Me.CNSDLSTATUS.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CNSDLSTATUS.Caption = "Status"
+        Me.CNSDLSTATUS.FieldName = "CONUSTATUS"
+        Me.CNSDLSTATUS.Name = "CNSDLSTATUS"
+        Me.CNSDLSTATUS.OptionsFilter.AllowFilter = False
+        Me.CNSDLSTATUS.Visible = True
+        Me.CNSDLSTATUS.VisibleIndex = 2
+        Me.CNSDLSTATUS.Width = 133
+        '
+        'CNSDLSUBSTATUS
+        '
+        Me.CNSDLSUBSTATUS.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLSUBSTATUS.AppearanceCell.Options.UseFont = True
+        Me.CNSDLSUBSTATUS.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLSUBSTATUS.AppearanceHeader.Options.UseFont = True
+        Me.CNSDLSUBSTATUS.AppearanceHeader.Options.UseTextOptions = True
+        Me.CNSDLSUBSTATUS.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CNSDLSUBSTATUS.Caption = "SubStatus"
+        Me.CNSDLSUBSTATUS.FieldName = "CSUBSTATUS"
+        Me.CNSDLSUBSTATUS.Name = "CNSDLSUBSTATUS"
+        Me.CNSDLSUBSTATUS.OptionsFilter.AllowFilter = False
+        Me.CNSDLSUBSTATUS.Visible = True
+        Me.CNSDLSUBSTATUS.VisibleIndex = 3
+        Me.CNSDLSUBSTATUS.Width = 151
+        '
+        'CNSDLCUSTOMERCATEGORY
+        '
+        Me.CNSDLCUSTOMERCATEGORY.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLCUSTOMERCATEGORY.AppearanceCell.Options.UseFont = True
+        Me.CNSDLCUSTOMERCATEGORY.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLCUSTOMERCATEGORY.AppearanceHeader.Options.UseFont = True
+        Me.CNSDLCUSTOMERCATEGORY.AppearanceHeader.Options.UseTextOptions = True
+        Me.CNSDLCUSTOMERCATEGORY.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CNSDLCUSTOMERCATEGORY.Caption = "Category"
+        Me.CNSDLCUSTOMERCATEGORY.FieldName = "CCUSTOMERCATEGORY"
+        Me.CNSDLCUSTOMERCATEGORY.Name = "CNSDLCUSTOMERCATEGORY"
+        Me.CNSDLCUSTOMERCATEGORY.OptionsFilter.AllowFilter = False
+        Me.CNSDLCUSTOMERCATEGORY.Visible = True
+        Me.CNSDLCUSTOMERCATEGORY.VisibleIndex = 4
+        Me.CNSDLCUSTOMERCATEGORY.Width = 130
+        '
+        'DNSDLACCOUNTOPENINGDATE
+        '
+        Me.DNSDLACCOUNTOPENINGDATE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DNSDLACCOUNTOPENINGDATE.AppearanceCell.Options.UseFont = True
+        Me.DNSDLACCOUNTOPENINGDATE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DNSDLACCOUNTOPENINGDATE.AppearanceHeader.Options.UseFont = True
+        Me.DNSDLACCOUNTOPENINGDATE.AppearanceHeader.Options.UseTextOptions = True
+        Me.DNSDLACCOUNTOPENINGDATE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.DNSDLACCOUNTOPENINGDATE.Caption = "OpeningDate"
+        Me.DNSDLACCOUNTOPENINGDATE.FieldName = "DACCOUNTOPENINGDATE"
+        Me.DNSDLACCOUNTOPENINGDATE.Name = "DNSDLACCOUNTOPENINGDATE"
+        Me.DNSDLACCOUNTOPENINGDATE.OptionsFilter.AllowFilter = False
+        Me.DNSDLACCOUNTOPENINGDATE.Visible = True
+        Me.DNSDLACCOUNTOPENINGDATE.VisibleIndex = 5
+        Me.DNSDLACCOUNTOPENINGDATE.Width = 141
+        '
+        'CNSDLBRANCHCODE
+        '
+        Me.CNSDLBRANCHCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLBRANCHCODE.AppearanceCell.Options.UseFont = True
+        Me.CNSDLBRANCHCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLBRANCHCODE.AppearanceHeader.Options.UseFont = True
+        Me.CNSDLBRANCHCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CNSDLBRANCHCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CNSDLBRANCHCODE.Caption = "CDSLBranchCode"
+        Me.CNSDLBRANCHCODE.FieldName = "CBRANCHCODE"
+        Me.CNSDLBRANCHCODE.Name = "CNSDLBRANCHCODE"
+        Me.CNSDLBRANCHCODE.OptionsFilter.AllowFilter = False
+        Me.CNSDLBRANCHCODE.Visible = True
+        Me.CNSDLBRANCHCODE.VisibleIndex = 6
+        Me.CNSDLBRANCHCODE.Width = 152
+        '
+        'CNSDLFAMILYCODE
+        '
+        Me.CNSDLFAMILYCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLFAMILYCODE.AppearanceCell.Options.UseFont = True
+        Me.CNSDLFAMILYCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNSDLFAMILYCODE.AppearanceHeader.Options.UseFont = True
+        Me.CNSDLFAMILYCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CNSDLFAMILYCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CNSDLFAMILYCODE.Caption = "CDSLFamilyCode"
+        Me.CNSDLFAMILYCODE.FieldName = "CFAMILYCODE"
+        Me.CNSDLFAMILYCODE.Name = "CNSDLFAMILYCODE"
+        Me.CNSDLFAMILYCODE.OptionsFilter.AllowFilter = False
+        Me.CNSDLFAMILYCODE.Visible = True
+        Me.CNSDLFAMILYCODE.VisibleIndex = 7
+        Me.CNSDLFAMILYCODE.Width = 161
+        '
+        'GridView4
+        '
+        Me.GridView4.GridControl = Me.GrConLDNSDL
+        Me.GridView4.Name = "GridView4"
+        Me.GridView4.VertScrollVisibility = DevExpress.XtraGrid.Views.Base.ScrollVisibility.Never
+        '
+        'grpCDSLPOASignature
+        '
+        Me.grpCDSLPOASignature.Appearance.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grpCDSLPOASignature.Appearance.Options.UseFont = True
+        Me.grpCDSLPOASignature.Appearance.Options.UseTextOptions = True
+        Me.grpCDSLPOASignature.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.grpCDSLPOASignature.AppearanceCaption.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grpCDSLPOASignature.AppearanceCaption.Options.UseFont = True
+        Me.grpCDSLPOASignature.Controls.Add(Me.picPOASignature)
+        Me.grpCDSLPOASignature.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grpCDSLPOASignature.Location = New System.Drawing.Point(0, 0)
+        Me.grpCDSLPOASignature.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.grpCDSLPOASignature.Name = "grpCDSLPOASignature"
+        Me.grpCDSLPOASignature.Size = New System.Drawing.Size(388, 143)
+        Me.grpCDSLPOASignature.TabIndex = 298
+        Me.grpCDSLPOASignature.Text = "POA Signature"
+        '
+        'picPOASignature
+        '
+        Me.picPOASignature.Cursor = System.Windows.Forms.Cursors.Default
+        Me.picPOASignature.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.picPOASignature.Location = New System.Drawing.Point(2, 21)
+        Me.picPOASignature.Margin = New System.Windows.Forms.Padding(2)
+        Me.picPOASignature.Name = "picPOASignature"
+        Me.picPOASignature.Properties.Appearance.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.picPOASignature.Properties.Appearance.Options.UseFont = True
+        Me.picPOASignature.Properties.ReadOnly = True
+        Me.picPOASignature.Properties.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Zoom
+        Me.picPOASignature.Size = New System.Drawing.Size(384, 120)
+        Me.picPOASignature.TabIndex = 0
+        '
+        'grpCDSLAccountSignature
+        '
+        Me.grpCDSLAccountSignature.Appearance.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grpCDSLAccountSignature.Appearance.Options.UseFont = True
+        Me.grpCDSLAccountSignature.Appearance.Options.UseTextOptions = True
+        Me.grpCDSLAccountSignature.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.grpCDSLAccountSignature.AppearanceCaption.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grpCDSLAccountSignature.AppearanceCaption.Options.UseFont = True
+        Me.grpCDSLAccountSignature.Controls.Add(Me.picCDSLBoSignature)
+        Me.grpCDSLAccountSignature.Controls.Add(Me.picNSDLBoSignature)
+        Me.grpCDSLAccountSignature.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grpCDSLAccountSignature.Location = New System.Drawing.Point(0, 0)
+        Me.grpCDSLAccountSignature.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.grpCDSLAccountSignature.Name = "grpCDSLAccountSignature"
+        Me.grpCDSLAccountSignature.Size = New System.Drawing.Size(388, 149)
+        Me.grpCDSLAccountSignature.TabIndex = 297
+        Me.grpCDSLAccountSignature.Text = "Account Signature"
+        '
+        'picCDSLBoSignature
+        '
+        Me.picCDSLBoSignature.Cursor = System.Windows.Forms.Cursors.Default
+        Me.picCDSLBoSignature.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.picCDSLBoSignature.Location = New System.Drawing.Point(2, 21)
+        Me.picCDSLBoSignature.Margin = New System.Windows.Forms.Padding(2)
+        Me.picCDSLBoSignature.Name = "picCDSLBoSignature"
+        Me.picCDSLBoSignature.Properties.Appearance.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.picCDSLBoSignature.Properties.Appearance.Options.UseFont = True
+        Me.picCDSLBoSignature.Properties.ReadOnly = True
+        Me.picCDSLBoSignature.Properties.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Zoom
+        Me.picCDSLBoSignature.Size = New System.Drawing.Size(191, 126)
+        Me.picCDSLBoSignature.TabIndex = 2
+        '
+        'picNSDLBoSignature
+        '
+        Me.picNSDLBoSignature.Cursor = System.Windows.Forms.Cursors.Default
+        Me.picNSDLBoSignature.Dock = System.Windows.Forms.DockStyle.Right
+        Me.picNSDLBoSignature.Location = New System.Drawing.Point(193, 21)
+        Me.picNSDLBoSignature.Margin = New System.Windows.Forms.Padding(2)
+        Me.picNSDLBoSignature.Name = "picNSDLBoSignature"
+        Me.picNSDLBoSignature.Properties.Appearance.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.picNSDLBoSignature.Properties.Appearance.Options.UseFont = True
+        Me.picNSDLBoSignature.Properties.ReadOnly = True
+        Me.picNSDLBoSignature.Properties.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Zoom
+        Me.picNSDLBoSignature.Size = New System.Drawing.Size(193, 126)
+        Me.picNSDLBoSignature.TabIndex = 1
+        '
+        'lblAccountType
+        '
+        Me.lblAccountType.Location = New System.Drawing.Point(9, 8)
+        Me.lblAccountType.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.lblAccountType.Name = "lblAccountType"
+        Me.lblAccountType.Size = New System.Drawing.Size(52, 16)
+        Me.lblAccountType.StyleController = Me.stccLabelController
+        Me.lblAccountType.TabIndex = 299
+        Me.lblAccountType.Text = "Account"
+        '
+        'lblfromdt
+        '
+        Me.lblfromdt.Location = New System.Drawing.Point(5, 8)
+        Me.lblfromdt.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.lblfromdt.Name = "lblfromdt"
+        Me.lblfromdt.Size = New System.Drawing.Size(63, 16)
+        Me.lblfromdt.StyleController = Me.stccLabelController
+        Me.lblfromdt.TabIndex = 303
+        Me.lblfromdt.Text = "From Date"
+        '
+        'lbltodt
+        '
+        Me.lbltodt.Location = New System.Drawing.Point(5, 34)
+        Me.lbltodt.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.lbltodt.Name = "lbltodt"
+        Me.lbltodt.Size = New System.Drawing.Size(47, 16)
+        Me.lbltodt.StyleController = Me.stccLabelController
+        Me.lbltodt.TabIndex = 304
+        Me.lbltodt.Text = "To Date"
+        '
+        'PanelControl1
+        '
+        Me.PanelControl1.Controls.Add(Me.ddptodt)
+        Me.PanelControl1.Controls.Add(Me.ddpfromdt)
+        Me.PanelControl1.Controls.Add(Me.lblfromdt)
+        Me.PanelControl1.Controls.Add(Me.lbltodt)
+        Me.PanelControl1.Location = New System.Drawing.Point(259, 6)
+        Me.PanelControl1.Margin = New System.Windows.Forms.Padding(2)
+        Me.PanelControl1.Name = "PanelControl1"
+        Me.PanelControl1.Size = New System.Drawing.Size(179, 58)
+        Me.PanelControl1.TabIndex = 305
+        '
+        'ddptodt
+        '
+        Me.ddptodt.AllowDrop = True
+        Me.ddptodt.EditValue = New Date(CType(0, Long))
+        Me.ddptodt.EnterMoveNextControl = True
+        Me.ddptodt.Location = New System.Drawing.Point(74, 31)
+        Me.ddptodt.Margin = New System.Windows.Forms.Padding(2)
+        Me.ddptodt.Name = "ddptodt"
+        Me.ddptodt.Properties.AutoHeight = False
+        Me.ddptodt.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.ddptodt.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.ddptodt.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.ddptodt.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.ddptodt.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.ddptodt.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.ddptodt.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.ddptodt.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTimeAdvancingCaret
+        Me.ddptodt.Size = New System.Drawing.Size(96, 20)
+        Me.ddptodt.StyleController = Me.stccLabelController
+        Me.ddptodt.TabIndex = 306
+        '
+        'ddpfromdt
+        '
+        Me.ddpfromdt.AllowDrop = True
+        Me.ddpfromdt.EditValue = New Date(CType(0, Long))
+        Me.ddpfromdt.EnterMoveNextControl = True
+        Me.ddpfromdt.Location = New System.Drawing.Point(74, 5)
+        Me.ddpfromdt.Margin = New System.Windows.Forms.Padding(2)
+        Me.ddpfromdt.Name = "ddpfromdt"
+        Me.ddpfromdt.Properties.AutoHeight = False
+        Me.ddpfromdt.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.ddpfromdt.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.ddpfromdt.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.ddpfromdt.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.ddpfromdt.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.ddpfromdt.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.ddpfromdt.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.ddpfromdt.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTimeAdvancingCaret
+        Me.ddpfromdt.Size = New System.Drawing.Size(97, 20)
+        Me.ddpfromdt.StyleController = Me.stccLabelController
+        Me.ddpfromdt.TabIndex = 305
+        '
+        'cmdExit
+        '
+        Me.cmdExit.ImageOptions.Image = CType(resources.GetObject("cmdExit.ImageOptions.Image"), System.Drawing.Image)
+        Me.cmdExit.ImageOptions.ImageIndex = 4
+        Me.cmdExit.Location = New System.Drawing.Point(125, 15)
+        Me.cmdExit.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdExit.Name = "cmdExit"
+        Me.cmdExit.Size = New System.Drawing.Size(38, 38)
+        Me.cmdExit.TabIndex = 309
+        Me.cmdExit.ToolTip = "Exit"
+        '
+        'cmdExcel
+        '
+        Me.cmdExcel.ImageOptions.Image = CType(resources.GetObject("cmdExcel.ImageOptions.Image"), System.Drawing.Image)
+        Me.cmdExcel.ImageOptions.ImageIndex = 3
+        Me.cmdExcel.Location = New System.Drawing.Point(85, 16)
+        Me.cmdExcel.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdExcel.Name = "cmdExcel"
+        Me.cmdExcel.Size = New System.Drawing.Size(38, 38)
+        Me.cmdExcel.TabIndex = 308
+        Me.cmdExcel.ToolTip = "Verify Client"
+        '
+        'cmdSave
+        '
+        Me.cmdSave.ImageOptions.Image = CType(resources.GetObject("cmdSave.ImageOptions.Image"), System.Drawing.Image)
+        Me.cmdSave.ImageOptions.ImageIndex = 6
+        Me.cmdSave.Location = New System.Drawing.Point(45, 16)
+        Me.cmdSave.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdSave.Name = "cmdSave"
+        Me.cmdSave.Size = New System.Drawing.Size(38, 38)
+        Me.cmdSave.TabIndex = 307
+        Me.cmdSave.ToolTip = "Save  [ F 8 ] "
+        '
+        'cmdRefresh
+        '
+        Me.cmdRefresh.ImageOptions.Image = CType(resources.GetObject("cmdRefresh.ImageOptions.Image"), System.Drawing.Image)
+        Me.cmdRefresh.ImageOptions.ImageIndex = 0
+        Me.cmdRefresh.Location = New System.Drawing.Point(5, 16)
+        Me.cmdRefresh.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdRefresh.Name = "cmdRefresh"
+        Me.cmdRefresh.Size = New System.Drawing.Size(38, 38)
+        Me.cmdRefresh.TabIndex = 306
+        Me.cmdRefresh.ToolTip = "Refresh"
+        '
+        'LabelControl1
+        '
+        Me.LabelControl1.Location = New System.Drawing.Point(9, 34)
+        Me.LabelControl1.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(37, 16)
+        Me.LabelControl1.StyleController = Me.stccLabelController
+        Me.LabelControl1.TabIndex = 311
+        Me.LabelControl1.Text = "Maker"
+        '
+        'ctxtMaker
+        '
+        Me.ctxtMaker.Location = New System.Drawing.Point(68, 31)
+        Me.ctxtMaker.Margin = New System.Windows.Forms.Padding(2)
+        Me.ctxtMaker.Name = "ctxtMaker"
+        Me.ctxtMaker.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtMaker.Properties.MaxLength = 10
+        Me.ctxtMaker.Size = New System.Drawing.Size(172, 22)
+        Me.ctxtMaker.StyleController = Me.stccLabelController
+        Me.ctxtMaker.TabIndex = 310
+        '
+        'PanelControl2
+        '
+        Me.PanelControl2.Controls.Add(Me.PanelControl7)
+        Me.PanelControl2.Controls.Add(Me.PanelControl6)
+        Me.PanelControl2.Controls.Add(Me.PanelControl3)
+        Me.PanelControl2.Controls.Add(Me.PanelControl1)
+        Me.PanelControl2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.PanelControl2.Location = New System.Drawing.Point(0, 0)
+        Me.PanelControl2.Name = "PanelControl2"
+        Me.PanelControl2.Size = New System.Drawing.Size(1067, 71)
+        Me.PanelControl2.TabIndex = 312
+        '
+        'PanelControl3
+        '
+        Me.PanelControl3.Controls.Add(Me.cmdExit)
+        Me.PanelControl3.Controls.Add(Me.cmdRefresh)
+        Me.PanelControl3.Controls.Add(Me.cmdSave)
+        Me.PanelControl3.Controls.Add(Me.cmdExcel)
+        Me.PanelControl3.Dock = System.Windows.Forms.DockStyle.Right
+        Me.PanelControl3.Location = New System.Drawing.Point(899, 2)
+        Me.PanelControl3.Name = "PanelControl3"
+        Me.PanelControl3.Size = New System.Drawing.Size(166, 67)
+        Me.PanelControl3.TabIndex = 0
+        '
+        'PanelControl5
+        '
+        Me.PanelControl5.Controls.Add(Me.SplitContainerControl1)
+        Me.PanelControl5.Dock = System.Windows.Forms.DockStyle.Right
+        Me.PanelControl5.Location = New System.Drawing.Point(675, 71)
+        Me.PanelControl5.Name = "PanelControl5"
+        Me.PanelControl5.Size = New System.Drawing.Size(392, 301)
+        Me.PanelControl5.TabIndex = 314
+        '
+        'SplitContainerControl1
+        '
+        Me.SplitContainerControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainerControl1.Horizontal = False
+        Me.SplitContainerControl1.Location = New System.Drawing.Point(2, 2)
+        Me.SplitContainerControl1.Name = "SplitContainerControl1"
+        Me.SplitContainerControl1.Panel1.Controls.Add(Me.grpCDSLAccountSignature)
+        Me.SplitContainerControl1.Panel1.Text = "Panel1"
+        Me.SplitContainerControl1.Panel2.Controls.Add(Me.grpCDSLPOASignature)
+        Me.SplitContainerControl1.Panel2.Text = "Panel2"
+        Me.SplitContainerControl1.Size = New System.Drawing.Size(388, 297)
+        Me.SplitContainerControl1.SplitterPosition = 149
+        Me.SplitContainerControl1.TabIndex = 0
+        Me.SplitContainerControl1.Text = "SplitContainerControl1"
+        '
+        'PanelControl4
+        '
+        Me.PanelControl4.Controls.Add(Me.grConReTransmit)
+        Me.PanelControl4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PanelControl4.Location = New System.Drawing.Point(0, 71)
+        Me.PanelControl4.Name = "PanelControl4"
+        Me.PanelControl4.Size = New System.Drawing.Size(675, 301)
+        Me.PanelControl4.TabIndex = 316
+        '
+        'grConReTransmit
+        '
+        Me.grConReTransmit.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grConReTransmit.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(2)
+        Me.grConReTransmit.Location = New System.Drawing.Point(2, 2)
+        Me.grConReTransmit.MainView = Me.grVwReTransmit
+        Me.grConReTransmit.Margin = New System.Windows.Forms.Padding(2)
+        Me.grConReTransmit.Name = "grConReTransmit"
+        Me.grConReTransmit.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryTransmit})
+        Me.grConReTransmit.Size = New System.Drawing.Size(671, 297)
+        Me.grConReTransmit.TabIndex = 297
+        Me.grConReTransmit.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grVwReTransmit, Me.GridView2})
+        '
+        'grVwReTransmit
+        '
+        Me.grVwReTransmit.Appearance.ColumnFilterButton.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.grVwReTransmit.Appearance.ColumnFilterButton.Options.UseFont = True
+        Me.grVwReTransmit.ColumnPanelRowHeight = 30
+        Me.grVwReTransmit.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.CCLIENTCODE, Me.CCLIENTNAME, Me.CCHK1, Me.Status, Me.commonno, Me.Actype, Me.Tdate, Me.GridColumn6, Me.GridColumn5})
+        Me.grVwReTransmit.GridControl = Me.grConReTransmit
+        Me.grVwReTransmit.Name = "grVwReTransmit"
+        Me.grVwReTransmit.OptionsBehavior.AllowIncrementalSearch = True
+        Me.grVwReTransmit.OptionsDetail.AutoZoomDetail = True
+        Me.grVwReTransmit.OptionsMenu.EnableColumnMenu = False
+        Me.grVwReTransmit.OptionsPrint.AutoWidth = False
+        Me.grVwReTransmit.OptionsView.ColumnAutoWidth = False
+        Me.grVwReTransmit.OptionsView.ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
+        Me.grVwReTransmit.OptionsView.ShowGroupPanel = False
+        '
+        'CCLIENTCODE
+        '
+        Me.CCLIENTCODE.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCLIENTCODE.AppearanceCell.Options.UseFont = True
+        Me.CCLIENTCODE.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCLIENTCODE.AppearanceHeader.Options.UseFont = True
+        Me.CCLIENTCODE.AppearanceHeader.Options.UseTextOptions = True
+        Me.CCLIENTCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CCLIENTCODE.Caption = "ClientCode"
+        Me.CCLIENTCODE.FieldName = "CCLIENTCODE"
+        Me.CCLIENTCODE.Name = "CCLIENTCODE"
+        Me.CCLIENTCODE.OptionsColumn.AllowEdit = False
+        Me.CCLIENTCODE.OptionsFilter.AllowFilter = False
+        Me.CCLIENTCODE.Visible = True
+        Me.CCLIENTCODE.VisibleIndex = 0
+        Me.CCLIENTCODE.Width = 117
+        '
+        'CCLIENTNAME
+        '
+        Me.CCLIENTNAME.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCLIENTNAME.AppearanceCell.Options.UseFont = True
+        Me.CCLIENTNAME.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCLIENTNAME.AppearanceHeader.Options.UseFont = True
+        Me.CCLIENTNAME.AppearanceHeader.Options.UseTextOptions = True
+        Me.CCLIENTNAME.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CCLIENTNAME.Caption = "Client Name"
+        Me.CCLIENTNAME.FieldName = "CCLIENTNAME"
+        Me.CCLIENTNAME.Name = "CCLIENTNAME"
+        Me.CCLIENTNAME.OptionsColumn.AllowEdit = False
+        Me.CCLIENTNAME.OptionsFilter.AllowFilter = False
+        Me.CCLIENTNAME.Visible = True
+        Me.CCLIENTNAME.VisibleIndex = 1
+        Me.CCLIENTNAME.Width = 193
+        '
+        'CCHK1
+        '
+        Me.CCHK1.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCHK1.AppearanceCell.Options.UseFont = True
+        Me.CCHK1.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.CCHK1.AppearanceHeader.Options.UseFont = True
+        Me.CCHK1.AppearanceHeader.Options.UseTextOptions = True
+        Me.CCHK1.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.CCHK1.Caption = "OrderId"
+        Me.CCHK1.ColumnEdit = Me.RepositoryTransmit
+        Me.CCHK1.FieldName = "CCHK1"
+        Me.CCHK1.Name = "CCHK1"
+        Me.CCHK1.OptionsFilter.AllowFilter = False
+        Me.CCHK1.Visible = True
+        Me.CCHK1.VisibleIndex = 2
+        Me.CCHK1.Width = 101
+        '
+        'RepositoryTransmit
+        '
+        Me.RepositoryTransmit.AutoHeight = False
+        Me.RepositoryTransmit.Caption = "1"
+        Me.RepositoryTransmit.Name = "RepositoryTransmit"
+        Me.RepositoryTransmit.ValueChecked = 1
+        Me.RepositoryTransmit.ValueGrayed = 0
+        Me.RepositoryTransmit.ValueUnchecked = 0
+        '
+        'Status
+        '
+        Me.Status.Caption = "Status"
+        Me.Status.FieldName = "Orderstatus"
+        Me.Status.Name = "Status"
+        '
+        'commonno
+        '
+        Me.commonno.Caption = "commonno"
+        Me.commonno.FieldName = "NCOMMONCLIENTNUMBER"
+        Me.commonno.Name = "commonno"
+        '
+        'Actype
+        '
+        Me.Actype.Caption = "Actype"
+        Me.Actype.FieldName = "CACCOUNTTYPE"
+        Me.Actype.Name = "Actype"
+        '
+        'Tdate
+        '
+        Me.Tdate.Caption = "Tdate"
+        Me.Tdate.FieldName = "Tdate"
+        Me.Tdate.Name = "Tdate"
+        '
+        'GridColumn6
+        '
+        Me.GridColumn6.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.GridColumn6.AppearanceCell.Options.UseFont = True
+        Me.GridColumn6.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!)
+        Me.GridColumn6.AppearanceHeader.Options.UseFont = True
+        Me.GridColumn6.Caption = "Date"
+        Me.GridColumn6.FieldName = "CORDERDATE"
+        Me.GridColumn6.Name = "GridColumn6"
+        Me.GridColumn6.Visible = True
+        Me.GridColumn6.VisibleIndex = 3
+        Me.GridColumn6.Width = 131
+        '
+        'GridColumn5
+        '
+        Me.GridColumn5.AppearanceCell.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridColumn5.AppearanceCell.Options.UseFont = True
+        Me.GridColumn5.AppearanceHeader.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridColumn5.AppearanceHeader.Options.UseFont = True
+        Me.GridColumn5.Caption = "TerminalID"
+        Me.GridColumn5.FieldName = "CTERMINALID"
+        Me.GridColumn5.Name = "GridColumn5"
+        Me.GridColumn5.OptionsColumn.AllowEdit = False
+        Me.GridColumn5.OptionsFilter.AllowFilter = False
+        Me.GridColumn5.Visible = True
+        Me.GridColumn5.VisibleIndex = 4
+        Me.GridColumn5.Width = 102
+        '
+        'GridView2
+        '
+        Me.GridView2.GridControl = Me.grConReTransmit
+        Me.GridView2.Name = "GridView2"
+        Me.GridView2.VertScrollVisibility = DevExpress.XtraGrid.Views.Base.ScrollVisibility.Never
+        '
+        'PanelControl6
+        '
+        Me.PanelControl6.Controls.Add(Me.leAcctType)
+        Me.PanelControl6.Controls.Add(Me.lblAccountType)
+        Me.PanelControl6.Controls.Add(Me.ctxtMaker)
+        Me.PanelControl6.Controls.Add(Me.LabelControl1)
+        Me.PanelControl6.Location = New System.Drawing.Point(8, 6)
+        Me.PanelControl6.Name = "PanelControl6"
+        Me.PanelControl6.Size = New System.Drawing.Size(246, 58)
+        Me.PanelControl6.TabIndex = 312
+        '
+        'PanelControl7
+        '
+        Me.PanelControl7.Controls.Add(Me.lblTotalRecords)
+        Me.PanelControl7.Controls.Add(Me.lblRecordsTransmitted)
+        Me.PanelControl7.Location = New System.Drawing.Point(443, 6)
+        Me.PanelControl7.Name = "PanelControl7"
+        Me.PanelControl7.Size = New System.Drawing.Size(207, 58)
+        Me.PanelControl7.TabIndex = 313
+        '
+        'frmClientReTransmit
+        '
+        Me.Appearance.Options.UseFont = True
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1067, 595)
+        Me.Controls.Add(Me.PanelControl4)
+        Me.Controls.Add(Me.PanelControl5)
+        Me.Controls.Add(Me.PanelControl2)
+        Me.Controls.Add(Me.XtraTabControl1)
+        Me.Font = New System.Drawing.Font("Arial", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(2)
+        Me.Name = "frmClientReTransmit"
+        Me.Text = "Re-Transmit Clients"
+        CType(Me.stccLabelController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgVerifyClientDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DxErrorProvider, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leAcctType.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DxValidationProvider, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.XtraTabControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.XtraTabControl1.ResumeLayout(False)
+        Me.XtraTabPage1.ResumeLayout(False)
+        CType(Me.GrConLDBackOffice, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GrVwLDBackOffice, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView3, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.XtraTabPage2.ResumeLayout(False)
+        CType(Me.GrConLDCDSL, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GrVwLDCDSL, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView5, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.XtraTabPage3.ResumeLayout(False)
+        CType(Me.GrConLDNSDL, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GrVwLDNSDL, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grpCDSLPOASignature, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpCDSLPOASignature.ResumeLayout(False)
+        CType(Me.picPOASignature.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grpCDSLAccountSignature, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpCDSLAccountSignature.ResumeLayout(False)
+        CType(Me.picCDSLBoSignature.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picNSDLBoSignature.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl1.ResumeLayout(False)
+        Me.PanelControl1.PerformLayout()
+        CType(Me.ddptodt.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ddptodt.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ddpfromdt.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ddpfromdt.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtMaker.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl2.ResumeLayout(False)
+        CType(Me.PanelControl3, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl3.ResumeLayout(False)
+        CType(Me.PanelControl5, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl5.ResumeLayout(False)
+        CType(Me.SplitContainerControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SplitContainerControl1.ResumeLayout(False)
+        CType(Me.PanelControl4, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl4.ResumeLayout(False)
+        CType(Me.grConReTransmit, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grVwReTransmit, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryTransmit, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl6, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl6.ResumeLayout(False)
+        Me.PanelControl6.PerformLayout()
+        CType(Me.PanelControl7, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl7.ResumeLayout(False)
+        Me.PanelControl7.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

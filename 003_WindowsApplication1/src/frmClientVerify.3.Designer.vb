@@ -1,0 +1,4 @@
+Partial Class frmClientVerify
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmClientVerifyTransmit
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents Pnldate As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ddptodt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpfromdt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblfromdt As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lbltodt As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtMaker As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblRecordsVerified As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTotalRecordstoVerify As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblText1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblText2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents nchkVerifyAllRecords As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdExcel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grpCDSLAccountSignature As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents picldsignature As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents picBocdslSignature As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents picNsdlPOASignature As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents grpCDSLPOASignature As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents RepositoryTransmit As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents DxErrorProvider As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents DxValidationProvider As DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents imgVeriyClientDetails As DevExpress.Utils.ImageCollection
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents leOption As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lbloption As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents grConVerifyClient As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwVerifyClient As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CCLIENTCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCLIENTNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NVERIFY As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepVerify As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NREJECT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepReject As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents CREASON As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repotxtreason As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents accounttype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents naccounttype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ReMemoExEdit As DevExpress.XtraEditors.Repository.RepositoryItemMemoExEdit
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPage1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GrConLDBackOffice As DevExpress.XtraGrid.GridControl
+End Class

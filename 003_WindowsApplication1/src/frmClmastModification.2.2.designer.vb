@@ -1,0 +1,4 @@
+Partial Class frmClmastModification
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmDpDetailsMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents stcLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stcTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents DNFillDisplay As DevExpress.XtraEditors.DataNavigator
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lbldpID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lbldpcode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents Bar2 As DevExpress.XtraBars.Bar
+    Friend WithEvents Bar3 As DevExpress.XtraBars.Bar
+    Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents stbarstatus As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem2 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents barStaticItemfrmInwardDate As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem3 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents stbarMaker As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents lblbeneficiaryac As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtbeneficiaryac As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtdpid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtdpcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbllddepositoryname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents CcmdxValidationProvider1 As WindowsApplication1.CCMDXValidationProvider
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents grConDpDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwdpdetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpDpDetailsgrid As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grColdpcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColdpid As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColbenac As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColexchg As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColbenacflag As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColpoaflag As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColrestrict As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColproddescrip As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColmb As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColprodcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColdeleteflag As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn157 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColWMSField As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grColdelete As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+End Class

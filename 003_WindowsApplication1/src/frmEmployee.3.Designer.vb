@@ -1,0 +1,4 @@
+Partial Class frmEmployee
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

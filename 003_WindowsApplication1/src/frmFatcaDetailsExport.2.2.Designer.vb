@@ -1,0 +1,5 @@
+Partial Class frmFatcaDetailsExport
+    Inherits DevExpress.XtraEditors.XtraForm
+
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmFormTrackerDispatched
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmFormTrackerReceived
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents Bar3 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents imgCourierMaster As DevExpress.Utils.ImageCollection
+    Friend WithEvents stclabelcontroller As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stctextcontroller As DevExpress.XtraEditors.StyleController
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lblBranchName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TextEdit2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LookUpEdit1 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ComboBoxEdit1 As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl7 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextEdit4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GridControl1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gcdetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GridControl2 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents brmainmenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lblbrname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblBranch As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtBranch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl3 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ntxtQuantity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lecourieredit As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblcourier As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbIOFlag As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblqty As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblFlag As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblrefno As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtrefcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ctxtOperator As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtDocType As DevExpress.XtraEditors.TextEdit
+End Class

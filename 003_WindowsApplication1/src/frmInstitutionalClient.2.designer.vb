@@ -1,0 +1,57 @@
+Partial Class frmInstitutionalClient
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents SimpleLabelItem15 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem16 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem22 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem23 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem24 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents Bar2 As DevExpress.XtraBars.Bar
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents Bar4 As DevExpress.XtraBars.Bar
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents ctxtSEBIregistration As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxt6A7Ataxesinclusive As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ctxt6A7Abankcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leContractdelivery As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtldcustodiansebi As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldfundsmanagercode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldclientexchangecode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leldstpprovider As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents chkPrintbranchbill As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkPrintbranchcontract As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldOthercharges As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldStampcharges As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldTurnover As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldServicetax As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldWarehousingclient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldFiiclient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldInstitutaionalclient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldOwntradingac As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem1 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem2 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem3 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem4 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem5 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem6 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem7 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem8 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem9 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlGroup5 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup6 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup7 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem17 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem18 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem19 As DevExpress.XtraLayout.SimpleLabelItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmInstitutionalClient
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents btnTransmitInLD As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem34 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldfirmname As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents SimpleLabelItem33 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem34 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem35 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem36 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem36 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem39 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar5 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents ImgInstitutional As DevExpress.Utils.ImageCollection
+    Friend WithEvents BtnRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem33 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtMCXFoCustodian As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtMCXCash As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtNseFoCustodian As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtBseFoCustodian As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem32 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem37 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem38 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem39 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem37 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem38 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem40 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem41 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents GrConInstitutional As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GrvwInstitutional As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grcolexchange As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolprintcont As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolscripcont As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolordercont As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoltradingcont As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolmarket4digit As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolnet4digit As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolbrok2digit As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolbrokid As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolincmarket As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolincnet As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolinclstt As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolinclservtax As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolinclstamp As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolincltt As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grconinclother As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolspanintereston As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repocmbldspaninterest As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents grcolnplanbased As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents LayoutControlItem40 As DevExpress.XtraLayout.LayoutControlItem
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmInward
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents stcLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents imgInOutDocs As DevExpress.Utils.ImageCollection
+    Friend WithEvents stcTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents TabMain As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tbpagInward As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grpInward As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents grpInwardDetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cmdInback As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grConInwardDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwInwardDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GroupControl24 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grconInRejection As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwInRejection As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Repchkedit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GroupControl13 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl22 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents DnFillDisplayIn As DevExpress.XtraEditors.DataNavigator
+    Friend WithEvents LabelControl39 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents sblblInledger As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents sblblInAcOpendt As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl17 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl18 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents piceditDoc As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents LabelControl50 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents grConDocDetail As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwDocDetail As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cmbkraflag As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl51 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbTokenbypass As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl49 As DevExpress.XtraEditors.LabelControl
+End Class

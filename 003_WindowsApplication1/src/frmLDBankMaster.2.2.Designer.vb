@@ -1,0 +1,5 @@
+Partial Class frmLDBankMaster
+    Inherits FrmLdBase
+
+    Friend WithEvents ctxtCity As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmLDBranchmaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ctxtbranchemailaddress As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkdefaultbranch As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ctxtbranchname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtbranchcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbldefaultbranch As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents grpldbranchdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblbranchname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchcode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchemailaddress As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblftpdiretory As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblctcldealercode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblctclbranch As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblipaddress As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchcontactperson As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbltelephoneno As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblmobileno As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchaddress1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchaddress3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblregionalcode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchcmsidbi As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchtype As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchcmshdfc As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchcmsciti As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchcmsuti As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchcmsscb As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchcmsicici As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem26 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem27 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchaddress2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grconldbranchdetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwldbranchdetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grconldfirmname As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwldfirmname As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ctxtauthorisedsign2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtauthorisedsign1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpbranchclosedate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpbranchopendate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblbranchopendate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchclosedate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem30 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grpldbarnchcmslocation As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpldbranchauthorisedsign As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblauthorisedsign1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblauthorisedsign2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+End Class

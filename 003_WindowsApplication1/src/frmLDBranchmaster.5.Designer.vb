@@ -1,0 +1,5 @@
+Partial Class frmLDBranchmaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+
+End Class

@@ -1,0 +1,747 @@
+Partial Class frmLDCustodianMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmLDCustodianMaster))
+        Me.StyleController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.stccLabelController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.brMainMenu = New DevExpress.XtraBars.BarManager(Me.components)
+        Me.BarMainMenu = New DevExpress.XtraBars.Bar()
+        Me.barDockControlTop = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlBottom = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlLeft = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlRight = New DevExpress.XtraBars.BarDockControl()
+        Me.ImageCollectionNew = New DevExpress.Utils.ImageCollection(Me.components)
+        Me.Imagecollection = New DevExpress.Utils.ImageCollection(Me.components)
+        Me.LayoutControl1 = New DevExpress.XtraLayout.LayoutControl()
+        Me.ctxtcustinstitution = New DevExpress.XtraEditors.TextEdit()
+        Me.leexchange = New DevExpress.XtraEditors.LookUpEdit()
+        Me.ctxtcustodiancode = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtparticipantcode = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtterminstitution = New DevExpress.XtraEditors.TextEdit()
+        Me.dnFillDisplay = New DevExpress.XtraEditors.DataNavigator()
+        Me.grConCustodian = New DevExpress.XtraGrid.GridControl()
+        Me.grvwCustodian = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.ctxtterminalcode = New DevExpress.XtraEditors.TextEdit()
+        Me.ccboFirmnumber = New DevExpress.XtraEditors.CheckedComboBoxEdit()
+        Me.grConFirmDetail = New DevExpress.XtraGrid.GridControl()
+        Me.grvwFirmDetail = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.LayoutControlGroup3 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.lblFirmordp = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem4 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem3 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem5 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem2 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem10 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem9 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem6 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem7 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.EmptySpaceItem1 = New DevExpress.XtraLayout.EmptySpaceItem()
+        Me.LayoutControlGroup2 = New DevExpress.XtraLayout.LayoutControlGroup()
+        Me.LayoutControlItem8 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.SimpleLabelItem1 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem2 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem3 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem4 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem5 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem6 = New DevExpress.XtraLayout.SimpleLabelItem()
+        Me.SimpleLabelItem7 = New DevExpress.XtraLayout.SimpleLabelItem()
+        CType(Me.StyleController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.stccLabelController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.brMainMenu, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ImageCollectionNew, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Imagecollection, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.LayoutControl1.SuspendLayout()
+        CType(Me.ctxtcustinstitution.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leexchange.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtcustodiancode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtparticipantcode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtterminstitution.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grConCustodian, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grvwCustodian, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtterminalcode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ccboFirmnumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grConFirmDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grvwFirmDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.lblFirmordp, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlGroup2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SimpleLabelItem7, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'StyleController
+        '
+        Me.StyleController.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!)
+        Me.StyleController.Appearance.Options.UseFont = True
+        Me.StyleController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.StyleController.AppearanceDisabled.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceDisabled.ForeColor = System.Drawing.Color.Blue
+        Me.StyleController.AppearanceDisabled.Options.UseBackColor = True
+        Me.StyleController.AppearanceDisabled.Options.UseFont = True
+        Me.StyleController.AppearanceDisabled.Options.UseForeColor = True
+        Me.StyleController.AppearanceDropDown.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceDropDown.Options.UseFont = True
+        Me.StyleController.AppearanceDropDownHeader.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.StyleController.AppearanceFocused.BackColor = System.Drawing.Color.Gold
+        Me.StyleController.AppearanceFocused.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceFocused.Options.UseBackColor = True
+        Me.StyleController.AppearanceFocused.Options.UseFont = True
+        Me.StyleController.AppearanceReadOnly.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StyleController.AppearanceReadOnly.ForeColor = System.Drawing.Color.Black
+        Me.StyleController.AppearanceReadOnly.Options.UseFont = True
+        Me.StyleController.AppearanceReadOnly.Options.UseForeColor = True
+        '
+        'stccLabelController
+        '
+        Me.stccLabelController.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.Appearance.Options.UseFont = True
+        Me.stccLabelController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.stccLabelController.AppearanceDisabled.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.stccLabelController.AppearanceDisabled.Options.UseBackColor = True
+        Me.stccLabelController.AppearanceDisabled.Options.UseFont = True
+        Me.stccLabelController.AppearanceDisabled.Options.UseForeColor = True
+        Me.stccLabelController.AppearanceDropDown.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceDropDown.Options.UseFont = True
+        Me.stccLabelController.AppearanceDropDownHeader.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.stccLabelController.AppearanceFocused.BackColor = System.Drawing.SystemColors.Info
+        Me.stccLabelController.AppearanceFocused.Font = New System.Drawing.Font(StringStore.GetString(131162), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceFocused.Options.UseBackColor = True
+        Me.stccLabelController.AppearanceFocused.Options.UseFont = True
+        Me.stccLabelController.AppearanceReadOnly.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceReadOnly.Options.UseFont = True
+        '
+        'brMainMenu
+        '
+        Me.brMainMenu.AllowCustomization = False
+        Me.brMainMenu.AllowQuickCustomization = False
+        Me.brMainMenu.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.BarMainMenu})
+        Me.brMainMenu.DockControls.Add(Me.barDockControlTop)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlBottom)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlLeft)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlRight)
+        Me.brMainMenu.Form = Me
+        Me.brMainMenu.HideBarsWhenMerging = False
+        Me.brMainMenu.Images = Me.ImageCollectionNew
+        Me.brMainMenu.MaxItemId = 0
+        '
+        'BarMainMenu
+        '
+        Me.BarMainMenu.BarAppearance.Normal.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BarMainMenu.BarAppearance.Normal.Options.UseFont = True
+        Me.BarMainMenu.BarName = StringStore.GetString(1893003)
+        Me.BarMainMenu.DockCol = 0
+        Me.BarMainMenu.DockRow = 0
+        Me.BarMainMenu.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
+        Me.BarMainMenu.OptionsBar.AllowQuickCustomization = False
+        Me.BarMainMenu.OptionsBar.DrawDragBorder = False
+        Me.BarMainMenu.OptionsBar.RotateWhenVertical = False
+        Me.BarMainMenu.OptionsBar.UseWholeRow = True
+        Me.BarMainMenu.Text = StringStore.GetString(1893003)
+        '
+        'barDockControlTop
+        '
+        Me.barDockControlTop.CausesValidation = False
+        Me.barDockControlTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barDockControlTop.Location = New System.Drawing.Point(0, 0)
+        Me.barDockControlTop.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.barDockControlTop.Size = New System.Drawing.Size(472, 29)
+        '
+        'barDockControlBottom
+        '
+        Me.barDockControlBottom.CausesValidation = False
+        Me.barDockControlBottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barDockControlBottom.Location = New System.Drawing.Point(0, 402)
+        Me.barDockControlBottom.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.barDockControlBottom.Size = New System.Drawing.Size(472, 0)
+        '
+        'barDockControlLeft
+        '
+        Me.barDockControlLeft.CausesValidation = False
+        Me.barDockControlLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me.barDockControlLeft.Location = New System.Drawing.Point(0, 29)
+        Me.barDockControlLeft.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.barDockControlLeft.Size = New System.Drawing.Size(0, 373)
+        '
+        'barDockControlRight
+        '
+        Me.barDockControlRight.CausesValidation = False
+        Me.barDockControlRight.Dock = System.Windows.Forms.DockStyle.Right
+        Me.barDockControlRight.Location = New System.Drawing.Point(472, 29)
+        Me.barDockControlRight.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.barDockControlRight.Size = New System.Drawing.Size(0, 373)
+        '
+        'ImageCollectionNew
+        '
+        Me.ImageCollectionNew.ImageStream = CType(resources.GetObject(StringStore.GetString(1359536)), DevExpress.Utils.ImageCollectionStreamer)
+        Me.ImageCollectionNew.Images.SetKeyName(0, StringStore.GetString(1330894))
+        Me.ImageCollectionNew.Images.SetKeyName(1, StringStore.GetString(1322941))
+        Me.ImageCollectionNew.Images.SetKeyName(2, StringStore.GetString(1330921))
+        Me.ImageCollectionNew.Images.SetKeyName(3, StringStore.GetString(1330954))
+        Me.ImageCollectionNew.Images.SetKeyName(4, StringStore.GetString(1812612))
+        Me.ImageCollectionNew.Images.SetKeyName(5, StringStore.GetString(1330989))
+        Me.ImageCollectionNew.Images.SetKeyName(6, StringStore.GetString(1331036))
+        Me.ImageCollectionNew.Images.SetKeyName(7, StringStore.GetString(1331075))
+        Me.ImageCollectionNew.InsertGalleryImage(StringStore.GetString(1331222), StringStore.GetString(1331257), DevExpress.Images.ImageResourceCache.Default.GetImage(StringStore.GetString(1331257)), 8)
+        Me.ImageCollectionNew.Images.SetKeyName(8, StringStore.GetString(1331222))
+        '
+        'Imagecollection
+        '
+        Me.Imagecollection.ImageStream = CType(resources.GetObject(StringStore.GetString(1893020)), DevExpress.Utils.ImageCollectionStreamer)
+        Me.Imagecollection.Images.SetKeyName(0, StringStore.GetString(1893075))
+        Me.Imagecollection.Images.SetKeyName(1, StringStore.GetString(1893090))
+        Me.Imagecollection.Images.SetKeyName(2, StringStore.GetString(1893107))
+        Me.Imagecollection.Images.SetKeyName(3, StringStore.GetString(1893128))
+        Me.Imagecollection.Images.SetKeyName(4, StringStore.GetString(1812552))
+        Me.Imagecollection.Images.SetKeyName(5, StringStore.GetString(1893145))
+        Me.Imagecollection.Images.SetKeyName(6, StringStore.GetString(1893166))
+        Me.Imagecollection.Images.SetKeyName(7, StringStore.GetString(1812577))
+        Me.Imagecollection.Images.SetKeyName(8, StringStore.GetString(1144842))
+        '
+        'LayoutControl1
+        '
+        Me.LayoutControl1.Appearance.ControlDisabled.ForeColor = System.Drawing.Color.Black
+        Me.LayoutControl1.Appearance.ControlDisabled.Options.UseForeColor = True
+        Me.LayoutControl1.Appearance.DisabledLayoutItem.ForeColor = System.Drawing.Color.Black
+        Me.LayoutControl1.Appearance.DisabledLayoutItem.Options.UseForeColor = True
+        Me.LayoutControl1.Controls.Add(Me.ctxtcustinstitution)
+        Me.LayoutControl1.Controls.Add(Me.leexchange)
+        Me.LayoutControl1.Controls.Add(Me.ctxtcustodiancode)
+        Me.LayoutControl1.Controls.Add(Me.ctxtparticipantcode)
+        Me.LayoutControl1.Controls.Add(Me.ctxtterminstitution)
+        Me.LayoutControl1.Controls.Add(Me.dnFillDisplay)
+        Me.LayoutControl1.Controls.Add(Me.grConCustodian)
+        Me.LayoutControl1.Controls.Add(Me.ctxtterminalcode)
+        Me.LayoutControl1.Controls.Add(Me.ccboFirmnumber)
+        Me.LayoutControl1.Controls.Add(Me.grConFirmDetail)
+        Me.LayoutControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LayoutControl1.Location = New System.Drawing.Point(0, 29)
+        Me.LayoutControl1.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.LayoutControl1.Name = StringStore.GetString(1238601)
+        Me.LayoutControl1.OptionsCustomizationForm.DesignTimeCustomizationFormPositionAndSize = New System.Nullable(Of System.Drawing.Rectangle)(New System.Drawing.Rectangle(526, 204, 250, 350))
+        Me.LayoutControl1.Root = Me.LayoutControlGroup1
+        Me.LayoutControl1.Size = New System.Drawing.Size(472, 373)
+        Me.LayoutControl1.StyleController = Me.StyleController
+        Me.LayoutControl1.TabIndex = 9
+        Me.LayoutControl1.Text = StringStore.GetString(1238601)
+        '
+        'ctxtcustinstitution
+        '
+        Me.ctxtcustinstitution.Location = New System.Drawing.Point(145, 181)
+        Me.ctxtcustinstitution.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.ctxtcustinstitution.MenuManager = Me.brMainMenu
+        Me.ctxtcustinstitution.Name = StringStore.GetString(5243896)
+        Me.ctxtcustinstitution.Properties.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtcustinstitution.Properties.Appearance.Options.UseFont = True
+        Me.ctxtcustinstitution.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtcustinstitution.Properties.MaxLength = 30
+        Me.ctxtcustinstitution.Size = New System.Drawing.Size(196, 20)
+        Me.ctxtcustinstitution.StyleController = Me.LayoutControl1
+        Me.ctxtcustinstitution.TabIndex = 19
+        '
+        'leexchange
+        '
+        Me.leexchange.Location = New System.Drawing.Point(145, 61)
+        Me.leexchange.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.leexchange.MenuManager = Me.brMainMenu
+        Me.leexchange.Name = StringStore.GetString(2741044)
+        Me.leexchange.Properties.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.leexchange.Properties.Appearance.Options.UseFont = True
+        Me.leexchange.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leexchange.Properties.NullText = ""
+        Me.leexchange.Size = New System.Drawing.Size(196, 20)
+        Me.leexchange.StyleController = Me.LayoutControl1
+        Me.leexchange.TabIndex = 18
+        '
+        'ctxtcustodiancode
+        '
+        Me.ctxtcustodiancode.Location = New System.Drawing.Point(145, 157)
+        Me.ctxtcustodiancode.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.ctxtcustodiancode.MenuManager = Me.brMainMenu
+        Me.ctxtcustodiancode.Name = StringStore.GetString(5243935)
+        Me.ctxtcustodiancode.Properties.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtcustodiancode.Properties.Appearance.Options.UseFont = True
+        Me.ctxtcustodiancode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtcustodiancode.Properties.MaxLength = 10
+        Me.ctxtcustodiancode.Size = New System.Drawing.Size(196, 20)
+        Me.ctxtcustodiancode.StyleController = Me.LayoutControl1
+        Me.ctxtcustodiancode.TabIndex = 16
+        '
+        'ctxtparticipantcode
+        '
+        Me.ctxtparticipantcode.Location = New System.Drawing.Point(145, 85)
+        Me.ctxtparticipantcode.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.ctxtparticipantcode.MenuManager = Me.brMainMenu
+        Me.ctxtparticipantcode.Name = StringStore.GetString(5243970)
+        Me.ctxtparticipantcode.Properties.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtparticipantcode.Properties.Appearance.Options.UseFont = True
+        Me.ctxtparticipantcode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtparticipantcode.Properties.MaxLength = 12
+        Me.ctxtparticipantcode.Size = New System.Drawing.Size(196, 20)
+        Me.ctxtparticipantcode.StyleController = Me.LayoutControl1
+        Me.ctxtparticipantcode.TabIndex = 14
+        '
+        'ctxtterminstitution
+        '
+        Me.ctxtterminstitution.Location = New System.Drawing.Point(145, 133)
+        Me.ctxtterminstitution.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.ctxtterminstitution.MenuManager = Me.brMainMenu
+        Me.ctxtterminstitution.Name = StringStore.GetString(5244009)
+        Me.ctxtterminstitution.Properties.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtterminstitution.Properties.Appearance.Options.UseFont = True
+        Me.ctxtterminstitution.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtterminstitution.Size = New System.Drawing.Size(196, 20)
+        Me.ctxtterminstitution.StyleController = Me.LayoutControl1
+        Me.ctxtterminstitution.TabIndex = 13
+        '
+        'dnFillDisplay
+        '
+        Me.dnFillDisplay.Appearance.BackColor = System.Drawing.Color.White
+        Me.dnFillDisplay.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dnFillDisplay.Appearance.Options.UseBackColor = True
+        Me.dnFillDisplay.Appearance.Options.UseFont = True
+        Me.dnFillDisplay.Buttons.Append.Visible = False
+        Me.dnFillDisplay.Buttons.CancelEdit.Visible = False
+        Me.dnFillDisplay.Buttons.EndEdit.Visible = False
+        Me.dnFillDisplay.Buttons.NextPage.Visible = False
+        Me.dnFillDisplay.Buttons.PrevPage.Visible = False
+        Me.dnFillDisplay.Buttons.Remove.Visible = False
+        Me.dnFillDisplay.Location = New System.Drawing.Point(322, 341)
+        Me.dnFillDisplay.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.dnFillDisplay.Name = StringStore.GetString(2741134)
+        Me.dnFillDisplay.Size = New System.Drawing.Size(138, 20)
+        Me.dnFillDisplay.StyleController = Me.LayoutControl1
+        Me.dnFillDisplay.TabIndex = 10
+        Me.dnFillDisplay.TextLocation = DevExpress.XtraEditors.NavigatorButtonsTextLocation.Center
+        '
+        'grConCustodian
+        '
+        Me.grConCustodian.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.grConCustodian.Location = New System.Drawing.Point(12, 227)
+        Me.grConCustodian.MainView = Me.grvwCustodian
+        Me.grConCustodian.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.grConCustodian.MenuManager = Me.brMainMenu
+        Me.grConCustodian.Name = StringStore.GetString(5244048)
+        Me.grConCustodian.Size = New System.Drawing.Size(448, 110)
+        Me.grConCustodian.TabIndex = 9
+        Me.grConCustodian.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grvwCustodian})
+        '
+        'grvwCustodian
+        '
+        Me.grvwCustodian.GridControl = Me.grConCustodian
+        Me.grvwCustodian.Name = StringStore.GetString(5244077)
+        Me.grvwCustodian.OptionsView.ShowGroupPanel = False
+        Me.grvwCustodian.OptionsView.ShowIndicator = False
+        '
+        'ctxtterminalcode
+        '
+        Me.ctxtterminalcode.Location = New System.Drawing.Point(145, 109)
+        Me.ctxtterminalcode.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.ctxtterminalcode.MenuManager = Me.brMainMenu
+        Me.ctxtterminalcode.Name = StringStore.GetString(2740856)
+        Me.ctxtterminalcode.Properties.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtterminalcode.Properties.Appearance.Options.UseFont = True
+        Me.ctxtterminalcode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtterminalcode.Properties.MaxLength = 10
+        Me.ctxtterminalcode.Size = New System.Drawing.Size(196, 20)
+        Me.ctxtterminalcode.StyleController = Me.LayoutControl1
+        Me.ctxtterminalcode.TabIndex = 8
+        '
+        'ccboFirmnumber
+        '
+        Me.ccboFirmnumber.Location = New System.Drawing.Point(145, 37)
+        Me.ccboFirmnumber.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.ccboFirmnumber.MenuManager = Me.brMainMenu
+        Me.ccboFirmnumber.Name = StringStore.GetString(4971240)
+        Me.ccboFirmnumber.Properties.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ccboFirmnumber.Properties.Appearance.Options.UseFont = True
+        Me.ccboFirmnumber.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.ccboFirmnumber.Size = New System.Drawing.Size(196, 20)
+        Me.ccboFirmnumber.StyleController = Me.LayoutControl1
+        Me.ccboFirmnumber.TabIndex = 4
+        '
+        'grConFirmDetail
+        '
+        Me.grConFirmDetail.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.grConFirmDetail.Location = New System.Drawing.Point(355, 37)
+        Me.grConFirmDetail.MainView = Me.grvwFirmDetail
+        Me.grConFirmDetail.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.grConFirmDetail.MenuManager = Me.brMainMenu
+        Me.grConFirmDetail.Name = StringStore.GetString(4813029)
+        Me.grConFirmDetail.Size = New System.Drawing.Size(100, 164)
+        Me.grConFirmDetail.TabIndex = 11
+        Me.grConFirmDetail.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grvwFirmDetail})
+        '
+        'grvwFirmDetail
+        '
+        Me.grvwFirmDetail.GridControl = Me.grConFirmDetail
+        Me.grvwFirmDetail.Name = StringStore.GetString(4813060)
+        Me.grvwFirmDetail.OptionsView.ShowGroupPanel = False
+        Me.grvwFirmDetail.OptionsView.ShowIndicator = False
+        '
+        'LayoutControlGroup1
+        '
+        Me.LayoutControlGroup1.CustomizationFormText = StringStore.GetString(1304990)
+        Me.LayoutControlGroup1.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
+        Me.LayoutControlGroup1.GroupBordersVisible = False
+        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlGroup3, Me.LayoutControlItem6, Me.LayoutControlItem7, Me.EmptySpaceItem1, Me.LayoutControlGroup2})
+        Me.LayoutControlGroup1.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlGroup1.Name = StringStore.GetString(1239214)
+        Me.LayoutControlGroup1.Size = New System.Drawing.Size(472, 373)
+        Me.LayoutControlGroup1.Text = StringStore.GetString(1239214)
+        Me.LayoutControlGroup1.TextVisible = False
+        '
+        'LayoutControlGroup3
+        '
+        Me.LayoutControlGroup3.AppearanceGroup.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlGroup3.AppearanceGroup.Options.UseFont = True
+        Me.LayoutControlGroup3.AppearanceItemCaption.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlGroup3.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlGroup3.CustomizationFormText = StringStore.GetString(1239313)
+        Me.LayoutControlGroup3.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.lblFirmordp, Me.LayoutControlItem4, Me.LayoutControlItem3, Me.LayoutControlItem5, Me.LayoutControlItem2, Me.LayoutControlItem10, Me.LayoutControlItem9, Me.SimpleLabelItem1, Me.SimpleLabelItem2, Me.SimpleLabelItem3, Me.SimpleLabelItem4, Me.SimpleLabelItem5, Me.SimpleLabelItem6, Me.SimpleLabelItem7})
+        Me.LayoutControlGroup3.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlGroup3.Name = StringStore.GetString(1239313)
+        Me.LayoutControlGroup3.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup3.Size = New System.Drawing.Size(338, 198)
+        Me.LayoutControlGroup3.Text = StringStore.GetString(5244104)
+        '
+        'lblFirmordp
+        '
+        Me.lblFirmordp.AppearanceItemCaption.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblFirmordp.AppearanceItemCaption.Options.UseFont = True
+        Me.lblFirmordp.Control = Me.ccboFirmnumber
+        Me.lblFirmordp.CustomizationFormText = StringStore.GetString(1239445)
+        Me.lblFirmordp.Location = New System.Drawing.Point(128, 0)
+        Me.lblFirmordp.Name = StringStore.GetString(4971308)
+        Me.lblFirmordp.Size = New System.Drawing.Size(200, 24)
+        Me.lblFirmordp.Text = StringStore.GetString(5244143)
+        Me.lblFirmordp.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
+        Me.lblFirmordp.TextSize = New System.Drawing.Size(0, 0)
+        Me.lblFirmordp.TextToControlDistance = 0
+        Me.lblFirmordp.TextVisible = False
+        '
+        'LayoutControlItem4
+        '
+        Me.LayoutControlItem4.AppearanceItemCaption.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlItem4.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlItem4.Control = Me.leexchange
+        Me.LayoutControlItem4.CustomizationFormText = StringStore.GetString(3572196)
+        Me.LayoutControlItem4.Location = New System.Drawing.Point(128, 24)
+        Me.LayoutControlItem4.Name = StringStore.GetString(1239809)
+        Me.LayoutControlItem4.Size = New System.Drawing.Size(200, 24)
+        Me.LayoutControlItem4.Text = StringStore.GetString(3572196)
+        Me.LayoutControlItem4.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
+        Me.LayoutControlItem4.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem4.TextToControlDistance = 0
+        Me.LayoutControlItem4.TextVisible = False
+        '
+        'LayoutControlItem3
+        '
+        Me.LayoutControlItem3.AppearanceItemCaption.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlItem3.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlItem3.Control = Me.ctxtparticipantcode
+        Me.LayoutControlItem3.CustomizationFormText = StringStore.GetString(5244168)
+        Me.LayoutControlItem3.Location = New System.Drawing.Point(128, 48)
+        Me.LayoutControlItem3.Name = StringStore.GetString(1239482)
+        Me.LayoutControlItem3.Size = New System.Drawing.Size(200, 24)
+        Me.LayoutControlItem3.Text = StringStore.GetString(5244199)
+        Me.LayoutControlItem3.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
+        Me.LayoutControlItem3.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem3.TextToControlDistance = 0
+        Me.LayoutControlItem3.TextVisible = False
+        '
+        'LayoutControlItem5
+        '
+        Me.LayoutControlItem5.AppearanceItemCaption.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlItem5.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlItem5.Control = Me.ctxtterminalcode
+        Me.LayoutControlItem5.CustomizationFormText = StringStore.GetString(1239869)
+        Me.LayoutControlItem5.Location = New System.Drawing.Point(128, 72)
+        Me.LayoutControlItem5.Name = StringStore.GetString(1239869)
+        Me.LayoutControlItem5.Size = New System.Drawing.Size(200, 24)
+        Me.LayoutControlItem5.Text = StringStore.GetString(5244236)
+        Me.LayoutControlItem5.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
+        Me.LayoutControlItem5.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem5.TextToControlDistance = 0
+        Me.LayoutControlItem5.TextVisible = False
+        '
+        'LayoutControlItem2
+        '
+        Me.LayoutControlItem2.AppearanceItemCaption.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlItem2.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlItem2.Control = Me.ctxtterminstitution
+        Me.LayoutControlItem2.CustomizationFormText = StringStore.GetString(5244267)
+        Me.LayoutControlItem2.Location = New System.Drawing.Point(128, 96)
+        Me.LayoutControlItem2.Name = StringStore.GetString(1239408)
+        Me.LayoutControlItem2.Size = New System.Drawing.Size(200, 24)
+        Me.LayoutControlItem2.Text = StringStore.GetString(5244294)
+        Me.LayoutControlItem2.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
+        Me.LayoutControlItem2.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem2.TextToControlDistance = 0
+        Me.LayoutControlItem2.TextVisible = False
+        '
+        'LayoutControlItem10
+        '
+        Me.LayoutControlItem10.AppearanceItemCaption.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlItem10.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlItem10.Control = Me.ctxtcustodiancode
+        Me.LayoutControlItem10.CustomizationFormText = StringStore.GetString(5244321)
+        Me.LayoutControlItem10.Location = New System.Drawing.Point(128, 120)
+        Me.LayoutControlItem10.Name = StringStore.GetString(1240319)
+        Me.LayoutControlItem10.Size = New System.Drawing.Size(200, 24)
+        Me.LayoutControlItem10.Text = StringStore.GetString(5244356)
+        Me.LayoutControlItem10.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
+        Me.LayoutControlItem10.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem10.TextToControlDistance = 0
+        Me.LayoutControlItem10.TextVisible = False
+        '
+        'LayoutControlItem9
+        '
+        Me.LayoutControlItem9.AppearanceItemCaption.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlItem9.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlItem9.Control = Me.ctxtcustinstitution
+        Me.LayoutControlItem9.CustomizationFormText = StringStore.GetString(5244294)
+        Me.LayoutControlItem9.Location = New System.Drawing.Point(128, 144)
+        Me.LayoutControlItem9.Name = StringStore.GetString(1240358)
+        Me.LayoutControlItem9.Size = New System.Drawing.Size(200, 24)
+        Me.LayoutControlItem9.Text = StringStore.GetString(5244294)
+        Me.LayoutControlItem9.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
+        Me.LayoutControlItem9.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem9.TextToControlDistance = 0
+        Me.LayoutControlItem9.TextVisible = False
+        '
+        'LayoutControlItem6
+        '
+        Me.LayoutControlItem6.AppearanceItemCaption.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlItem6.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlItem6.AppearanceItemCaption.Options.UseTextOptions = True
+        Me.LayoutControlItem6.AppearanceItemCaption.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.LayoutControlItem6.Control = Me.grConCustodian
+        Me.LayoutControlItem6.CustomizationFormText = StringStore.GetString(5212187)
+        Me.LayoutControlItem6.Location = New System.Drawing.Point(0, 198)
+        Me.LayoutControlItem6.Name = StringStore.GetString(1239681)
+        Me.LayoutControlItem6.Size = New System.Drawing.Size(452, 131)
+        Me.LayoutControlItem6.Text = StringStore.GetString(5244104)
+        Me.LayoutControlItem6.TextLocation = DevExpress.Utils.Locations.Top
+        Me.LayoutControlItem6.TextSize = New System.Drawing.Size(95, 14)
+        '
+        'LayoutControlItem7
+        '
+        Me.LayoutControlItem7.Control = Me.dnFillDisplay
+        Me.LayoutControlItem7.CustomizationFormText = StringStore.GetString(1239747)
+        Me.LayoutControlItem7.Location = New System.Drawing.Point(310, 329)
+        Me.LayoutControlItem7.Name = StringStore.GetString(1239747)
+        Me.LayoutControlItem7.Size = New System.Drawing.Size(142, 24)
+        Me.LayoutControlItem7.Text = StringStore.GetString(1239747)
+        Me.LayoutControlItem7.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem7.TextToControlDistance = 0
+        Me.LayoutControlItem7.TextVisible = False
+        '
+        'EmptySpaceItem1
+        '
+        Me.EmptySpaceItem1.AllowHotTrack = False
+        Me.EmptySpaceItem1.CustomizationFormText = StringStore.GetString(1240656)
+        Me.EmptySpaceItem1.Location = New System.Drawing.Point(0, 329)
+        Me.EmptySpaceItem1.Name = StringStore.GetString(1240656)
+        Me.EmptySpaceItem1.Size = New System.Drawing.Size(310, 24)
+        Me.EmptySpaceItem1.Text = StringStore.GetString(1240656)
+        Me.EmptySpaceItem1.TextSize = New System.Drawing.Size(0, 0)
+        '
+        'LayoutControlGroup2
+        '
+        Me.LayoutControlGroup2.AppearanceGroup.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlGroup2.AppearanceGroup.Options.UseFont = True
+        Me.LayoutControlGroup2.AppearanceItemCaption.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LayoutControlGroup2.AppearanceItemCaption.Options.UseFont = True
+        Me.LayoutControlGroup2.CustomizationFormText = StringStore.GetString(2811090)
+        Me.LayoutControlGroup2.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem8})
+        Me.LayoutControlGroup2.Location = New System.Drawing.Point(338, 0)
+        Me.LayoutControlGroup2.Name = StringStore.GetString(1351098)
+        Me.LayoutControlGroup2.Padding = New DevExpress.XtraLayout.Utils.Padding(2, 2, 2, 2)
+        Me.LayoutControlGroup2.Size = New System.Drawing.Size(114, 198)
+        Me.LayoutControlGroup2.Text = StringStore.GetString(2811090)
+        '
+        'LayoutControlItem8
+        '
+        Me.LayoutControlItem8.Control = Me.grConFirmDetail
+        Me.LayoutControlItem8.CustomizationFormText = StringStore.GetString(1240282)
+        Me.LayoutControlItem8.Location = New System.Drawing.Point(0, 0)
+        Me.LayoutControlItem8.Name = StringStore.GetString(1240282)
+        Me.LayoutControlItem8.Size = New System.Drawing.Size(104, 168)
+        Me.LayoutControlItem8.Text = StringStore.GetString(1240282)
+        Me.LayoutControlItem8.TextLocation = DevExpress.Utils.Locations.Top
+        Me.LayoutControlItem8.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem8.TextToControlDistance = 0
+        Me.LayoutControlItem8.TextVisible = False
+        '
+        'LayoutControlItem1
+        '
+        Me.LayoutControlItem1.Control = Me.ctxtterminstitution
+        Me.LayoutControlItem1.CustomizationFormText = StringStore.GetString(5244267)
+        Me.LayoutControlItem1.Location = New System.Drawing.Point(0, 112)
+        Me.LayoutControlItem1.Name = StringStore.GetString(1239408)
+        Me.LayoutControlItem1.Size = New System.Drawing.Size(283, 28)
+        Me.LayoutControlItem1.Text = StringStore.GetString(5244294)
+        Me.LayoutControlItem1.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
+        Me.LayoutControlItem1.TextSize = New System.Drawing.Size(79, 18)
+        Me.LayoutControlItem1.TextToControlDistance = 78
+        '
+        'SimpleLabelItem1
+        '
+        Me.SimpleLabelItem1.AllowHotTrack = False
+        Me.SimpleLabelItem1.CustomizationFormText = StringStore.GetString(5244143)
+        Me.SimpleLabelItem1.Location = New System.Drawing.Point(0, 0)
+        Me.SimpleLabelItem1.Name = StringStore.GetString(1239540)
+        Me.SimpleLabelItem1.Size = New System.Drawing.Size(128, 24)
+        Me.SimpleLabelItem1.Text = StringStore.GetString(5244143)
+        Me.SimpleLabelItem1.TextSize = New System.Drawing.Size(95, 14)
+        '
+        'SimpleLabelItem2
+        '
+        Me.SimpleLabelItem2.AllowHotTrack = False
+        Me.SimpleLabelItem2.CustomizationFormText = StringStore.GetString(3572196)
+        Me.SimpleLabelItem2.Location = New System.Drawing.Point(0, 24)
+        Me.SimpleLabelItem2.Name = StringStore.GetString(1239594)
+        Me.SimpleLabelItem2.Size = New System.Drawing.Size(128, 24)
+        Me.SimpleLabelItem2.Text = StringStore.GetString(3572196)
+        Me.SimpleLabelItem2.TextSize = New System.Drawing.Size(95, 14)
+        '
+        'SimpleLabelItem3
+        '
+        Me.SimpleLabelItem3.AllowHotTrack = False
+        Me.SimpleLabelItem3.CustomizationFormText = StringStore.GetString(5244199)
+        Me.SimpleLabelItem3.Location = New System.Drawing.Point(0, 48)
+        Me.SimpleLabelItem3.Name = StringStore.GetString(1239648)
+        Me.SimpleLabelItem3.Size = New System.Drawing.Size(128, 24)
+        Me.SimpleLabelItem3.Text = StringStore.GetString(5244199)
+        Me.SimpleLabelItem3.TextSize = New System.Drawing.Size(95, 14)
+        '
+        'SimpleLabelItem4
+        '
+        Me.SimpleLabelItem4.AllowHotTrack = False
+        Me.SimpleLabelItem4.CustomizationFormText = StringStore.GetString(5244236)
+        Me.SimpleLabelItem4.Location = New System.Drawing.Point(0, 72)
+        Me.SimpleLabelItem4.Name = StringStore.GetString(1239923)
+        Me.SimpleLabelItem4.Size = New System.Drawing.Size(128, 24)
+        Me.SimpleLabelItem4.Text = StringStore.GetString(5244236)
+        Me.SimpleLabelItem4.TextSize = New System.Drawing.Size(95, 14)
+        '
+        'SimpleLabelItem5
+        '
+        Me.SimpleLabelItem5.AllowHotTrack = False
+        Me.SimpleLabelItem5.CustomizationFormText = StringStore.GetString(5244294)
+        Me.SimpleLabelItem5.Location = New System.Drawing.Point(0, 96)
+        Me.SimpleLabelItem5.Name = StringStore.GetString(1239969)
+        Me.SimpleLabelItem5.Size = New System.Drawing.Size(128, 24)
+        Me.SimpleLabelItem5.Text = StringStore.GetString(5244294)
+        Me.SimpleLabelItem5.TextSize = New System.Drawing.Size(95, 14)
+        '
+        'SimpleLabelItem6
+        '
+        Me.SimpleLabelItem6.AllowHotTrack = False
+        Me.SimpleLabelItem6.CustomizationFormText = StringStore.GetString(5244356)
+        Me.SimpleLabelItem6.Location = New System.Drawing.Point(0, 120)
+        Me.SimpleLabelItem6.Name = StringStore.GetString(1240019)
+        Me.SimpleLabelItem6.Size = New System.Drawing.Size(128, 24)
+        Me.SimpleLabelItem6.Text = StringStore.GetString(5244356)
+        Me.SimpleLabelItem6.TextSize = New System.Drawing.Size(95, 14)
+        '
+        'SimpleLabelItem7
+        '
+        Me.SimpleLabelItem7.AllowHotTrack = False
+        Me.SimpleLabelItem7.CustomizationFormText = StringStore.GetString(5244294)
+        Me.SimpleLabelItem7.Location = New System.Drawing.Point(0, 144)
+        Me.SimpleLabelItem7.Name = StringStore.GetString(1240063)
+        Me.SimpleLabelItem7.Size = New System.Drawing.Size(128, 24)
+        Me.SimpleLabelItem7.Text = StringStore.GetString(5244294)
+        Me.SimpleLabelItem7.TextSize = New System.Drawing.Size(95, 14)
+        '
+        'frmLDCustodianMaster
+        '
+        Me.Appearance.Font = New System.Drawing.Font(StringStore.GetString(131162), 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Appearance.Options.UseFont = True
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(472, 402)
+        Me.Controls.Add(Me.LayoutControl1)
+        Me.Controls.Add(Me.barDockControlLeft)
+        Me.Controls.Add(Me.barDockControlRight)
+        Me.Controls.Add(Me.barDockControlBottom)
+        Me.Controls.Add(Me.barDockControlTop)
+        Me.Icon = CType(resources.GetObject(StringStore.GetString(1131262)), System.Drawing.Icon)
+        Me.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.Name = StringStore.GetString(5244389)
+        Me.Text = StringStore.GetString(1142434)
+        CType(Me.StyleController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.stccLabelController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.brMainMenu, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ImageCollectionNew, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Imagecollection, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.LayoutControl1.ResumeLayout(False)
+        CType(Me.ctxtcustinstitution.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leexchange.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtcustodiancode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtparticipantcode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtterminstitution.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grConCustodian, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grvwCustodian, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtterminalcode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ccboFirmnumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grConFirmDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grvwFirmDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.lblFirmordp, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlGroup2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SimpleLabelItem7, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

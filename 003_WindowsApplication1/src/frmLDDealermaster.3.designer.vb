@@ -1,0 +1,64 @@
+Partial Class frmLDDealermaster
+    Inherits FrmLdBase
+
+    Friend WithEvents grconProduct As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwProduct As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents pnlGrid As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grconExchCash As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwExchCash As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents SplitterControl1 As DevExpress.XtraEditors.SplitterControl
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn13 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn14 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn12 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn15 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repchkcash As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepChkEdit As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents CtxtMnuSelectAll As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents SelectAllmnu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnSelectAllmnu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents leBranchCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ChkDefaultDealer As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem12 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem12 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents Cbomapping As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LayoutControlItem16 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtemailaddress As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblemailaddress As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Cbocategory As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LayoutControlItem17 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem13 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem15 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem16 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem18 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem14 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents ctxtipaddress As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem15 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem17 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents lblnFsharepercent As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents txtnFsharepercent As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem18 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblnSsharepercent As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents txtnSsharepercent As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem19 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtemailbcc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtemailcc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SimpleLabelItem19 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem20 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem21 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem20 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents ntxtmobile As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SimpleLabelItem21 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem22 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem3 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem4 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents lblDealerInactive As DevExpress.XtraLayout.SimpleLabelItem
+
+End Class

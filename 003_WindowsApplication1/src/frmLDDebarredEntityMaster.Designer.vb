@@ -1,0 +1,51 @@
+Partial Class frmLDDebarredEntityMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    FRIEND WithEvents LDBarManager As DevExpress.XtraBars.BarManager
+    FRIEND WithEvents Bar1 As DevExpress.XtraBars.Bar
+    FRIEND WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    FRIEND WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    FRIEND WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    FRIEND WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    FRIEND WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    FRIEND WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    FRIEND WithEvents dnFillDisplay As DevExpress.XtraEditors.DataNavigator
+    FRIEND WithEvents imgReferenceMaster As DevExpress.Utils.ImageCollection
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
+    Friend WithEvents SimpleLabelItem2 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem1 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents grConDebbaredEntity As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwDebarredEntity As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents StyleController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents SimpleLabelItem6 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cTxtEntityName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl27 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl26 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtPanNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cTxtReason As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents DtEndDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents DtStartDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents cTxtTelephoneNo2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cTxtMobileNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cTxtPinCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cTxtAddress3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cTxtAddress2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grConFirm As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwFirmNumber As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents cTxtAddress As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cTxtLastName As DevExpress.XtraEditors.TextEdit
+End Class

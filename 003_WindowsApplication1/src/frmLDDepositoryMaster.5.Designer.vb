@@ -1,0 +1,4 @@
+Partial Class frmLDDepositoryMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

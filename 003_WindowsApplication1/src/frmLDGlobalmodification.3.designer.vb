@@ -1,0 +1,5 @@
+Partial Class frmLDGlobalmodification
+    Inherits DevExpress.XtraEditors.XtraForm
+
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmLdFamilysetting
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GridColumn194 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn203 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn195 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn204 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn196 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn212 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn205 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn197 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn206 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn198 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn207 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn199 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn208 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn200 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Repotxtsubcode As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepoSubbrokspn As DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit
+    Friend WithEvents Repobroktype As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents DxErroprov As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents ImageCollectionNewM As DevExpress.Utils.ImageCollection
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctxtbranchcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents pnlfamilyname As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblfamilyname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblfamilycode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtzonalcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfamilycode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblzonalcode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnlbranchname As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblbranchname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnlzonalname As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblzonalname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblbranchcode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtdealercode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents pnlintroducername As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblintroducername As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lbldealercode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblintroducercode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnldealername As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lbldealername As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtintroducercode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtregionalcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents pnltlname As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lbltlname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblregionalcode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lbltlcode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnlregionalname As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblregionname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxttlcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+End Class

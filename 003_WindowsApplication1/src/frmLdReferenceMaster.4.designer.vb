@@ -1,0 +1,65 @@
+Partial Class frmLdReferenceMaster
+    Inherits FrmLdBase
+
+
+    Friend WithEvents SimpleLabelItem49 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem50 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem51 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem52 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem53 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem54 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents ctxtIssuedPlace As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents dtxtIssuedDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LayoutControlItem56 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem57 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem56 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem57 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents ctxtAdd3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAdd2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAdd1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup7 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup8 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem58 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem59 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem60 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup9 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtCountry As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents layitemCity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents layitemCountry As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ntxtPinCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leState As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem63 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem64 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem21 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem26 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem27 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem58 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem59 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem3 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents lePerState As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtPerCountry As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ntxtPerPinCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtPerCity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtPerAdd3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtPerAdd2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtPerAdd1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem21 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem22 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem23 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents layitemPerCity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem27 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents layitemPerCountry As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem66 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem24 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem61 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem62 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem63 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem64 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents EmptySpaceItem4 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem7 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents chkGenSameasCorresp As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem61 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtfatcaBirthCity As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmMenu
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents mnuProspectiveClientMast As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuOpeningBalance As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ImageCollection2 As DevExpress.Utils.ImageCollection
+    Friend WithEvents BarButtonItem11 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem12 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem13 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem15 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem16 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem17 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarDockingMenuItem1 As DevExpress.XtraBars.BarDockingMenuItem
+    Friend WithEvents mnuUtiUserGroupMast As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuUtiuserlevel As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnurptutiuserlogon As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuRptUserGroupProfile As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuUtiuserprofile As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents Statubr_LoginDetails As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarStaticItem4 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents statusbr_ButSuccLogin As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents statusbr_ButSuccLogOff As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents statusbr_ButUnSuccLogIn As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents statusbr_ButUnSuccLogInAttempt As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuAuditUserlistReport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuRptAuditUserGroupProfileR As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents baritemutilastlogin As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents ButSuccLogin As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ButSuccLogOff As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ButUnSuccLogIn As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ButUnSuccLogInAttempt As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem14 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarStaticItem5 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem6 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents staticitm_UserId As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents mnuutiGroupVerify As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuutiUserlevelVerify As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuutiuserreports As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarButtonItem18 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents AlertControl1 As DevExpress.XtraBars.Alerter.AlertControl
+    Friend WithEvents BarStaticItem7 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents mnuUserlistReport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuUserOracleAudit As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuutiProfileVerify As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuUserProfileAudit As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuImpDalvezoXml As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuidbiexport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarSubItem1 As DevExpress.XtraBars.BarSubItem
+End Class

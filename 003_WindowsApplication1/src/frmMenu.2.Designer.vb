@@ -1,0 +1,54 @@
+Partial Class frmMenu
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents BarMgr1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents comFile As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents FileExport As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnuExpLD As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuExpPOAToCDSLFront As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuExpCDSLFront As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuexpCDSLBack As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuexpNSDLFront As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuexpNSDLClientPoaMapping As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents FileImport As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents men As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents menuReports As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnUtility As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents menuExit As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuutiexport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuCDSLImpBank As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuexpCDSLMasPOA As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnuMasterPOADPA5 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuMasterPOADPE4 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuImpBOMaster As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnuImpDPA5 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuImoDPE4 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuPOALink As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuNsdlImpMaster As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuBank As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents m As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents m1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterPOASetup As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents menuMasterPOASetupCDSL As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterPOASetupNSDL As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterPOASetupMaster As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterClInfo As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents menuMasterClInfoSetup As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterClVerify As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterClUnverify As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterClTransmit As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterScanning As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents menuMasterScanningSign As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterScanningDocs As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterBranch As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents menuMasterFamily As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents menuMasterFranking As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents menuMasterOther As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents menuMasterCompSpecDet As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents menuMasterBranchCDSL As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents menuMasterBranchNSDL As DevExpress.XtraBars.BarButtonItem
+End Class

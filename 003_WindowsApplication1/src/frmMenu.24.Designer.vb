@@ -1,0 +1,4 @@
+Partial Class frmMenu
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

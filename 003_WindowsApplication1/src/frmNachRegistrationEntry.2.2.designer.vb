@@ -1,0 +1,4 @@
+Partial Class frmNachRegistrationEntry
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

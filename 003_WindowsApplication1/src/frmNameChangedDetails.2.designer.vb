@@ -1,0 +1,55 @@
+Partial Class frmNameChangedDetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents LabelControl28 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl27 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl26 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit9 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit8 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit6 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControl2 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents ctxtldmiddlenamenew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldlastnamenew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldfirstnewname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldlastname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldmidlename As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldfirstname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblldfirstname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldmiddlename As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbllldlastname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldfistnamenew As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldlastnamenew As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblmiddlenamenew As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControl4 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents ctxtnsdlreasoncodenew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdlnewfirstname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtnsdlname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem18 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem19 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem21 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControl3 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents ctxtcdsllastnamenew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslMiddlenamenew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslfirstnamenew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslreasoncodenew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdsllastname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslmiddlename As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcdslfirstname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblcdslfirstname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcdslmiddlename As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem13 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem15 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem12 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem16 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem17 As DevExpress.XtraLayout.LayoutControlItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmNameChangedDetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents tbpgnameasperpan As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents LayoutControl5 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroup4 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents grpsholder As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabfirstholder As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabsecholder As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup48 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents tabthirdholder As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grpsecholder As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grpthirdholder As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grpfirstholder As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LayoutControl6 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents ctxtldnameasperPAN As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldnameasperPANnew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhmnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhfnameaspannew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhlnameaspannew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhlnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhmnameaspannew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhfnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup5 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem20 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem14 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControl7 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents ctxtldshnameasperPANnew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshlnameaspannew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshmnameaspannew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshfnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshnameasperPAN As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshlnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshmnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshfnameaspannew As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup6 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem22 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem5 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem23 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem24 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem25 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem26 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem27 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem28 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem29 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControl8 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents ctxtldthnameasperPAN As DevExpress.XtraEditors.TextEdit
+End Class

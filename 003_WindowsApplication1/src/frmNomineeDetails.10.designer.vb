@@ -1,0 +1,54 @@
+Partial Class frmNomineeDetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents leldmobilefamily As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtLdSpanCharge As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cTxtLdCurrDealCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem566 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem567 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtSubscriptionCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem722 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem723 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem724 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grcolnplanbased As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents EmptySpaceItem183 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents Repoldclosuredt As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents chkOrderHistory As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItemorderhistry As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtemailauthperson As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtmobileauthperson As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtstockcostdr As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblstockcostdr As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblmobileauthperson As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblemailauthperson As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem9 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ChkLDCommOpt As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents grcolroundoffstamp As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemComboBox1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents grcolcstampincdec As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ctxtRelId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ntxtldspanshortfall As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leldspanshortfallmast As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlGroup10 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem19 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents chknsdlnmguardaddrasperm As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknsdlnmaddraspermnt As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknsdlnmguardaddrascorre As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknsdlnmaddrascorre As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknmguardianpermeadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknomineepermadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chk2ndnmguardianpermeadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdsl2ndnomperadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chk3rdnmguardianpermeadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chk2ndnmguardiancorreadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdsl2ndnomcorreadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknmguardiancorreadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chknomineecorreadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chk3rdnmguardiancorreadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdsl3rdnomperadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkcdsl3rdnomcorreadd As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldnmguardsameaspermanan As DevExpress.XtraEditors.CheckEdit
+End Class

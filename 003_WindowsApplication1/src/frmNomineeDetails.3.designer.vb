@@ -1,0 +1,53 @@
+Partial Class frmNomineeDetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents lblldshnationality As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldthpan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthrelation As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpldthdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblldthname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthrelation As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthpan As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldthaddress1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthprefix As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldthprefix As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthaddress1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldthcountry As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthaddress3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthaddress2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldthaddress2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthaddress3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthcountry As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem226 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldthpin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldthpin As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldthmobile As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthtel3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthtel2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthtel1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldthtelephone1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthtelephone2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthtelephone3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthmobile As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpldthdob As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ctxtldthfax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldthfax As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthdob As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldthnationality As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leldthmaritalstatus As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leldthgender As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldthgender As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthmaritalstatus As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldthnationality As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldthstate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldthstate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpldshpassportissuedon As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ctxtldshpassportissuedplace As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshpassportno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblldshpassportno As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldshpassportissuedplace As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblldshpassportissuedon As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ddpldthpassportexpiredon As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpldthpassportissuedon As DevExpress.XtraEditors.DateEdit
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmNomineeDetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ctxtldthnomadd2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthnomadd1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthnomprefix As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthnompan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ddpldthnomdob As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ctxtldthnomname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkld3nmsameaspermanan As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkld3nmsameascorresp As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlGroup12 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem142 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem33 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem143 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem146 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem156 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem158 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem159 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem160 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem161 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem162 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem163 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem164 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem165 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem166 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem167 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem168 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem169 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem171 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem172 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem187 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem188 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem189 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem190 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem191 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem192 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem193 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem43 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem60 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents RepositoryItemCheckEdit71 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents EmptySpaceItem36 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents RepositoryItemCheckEdit72 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit73 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents btnldthnompanverify As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem194 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldthnompin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem195 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents RepositoryItemCheckEdit74 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit75 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit76 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmNomineeDetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents RepositoryItemCheckEdit307 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit308 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit309 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit310 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents LayoutControlItem233 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem253 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem254 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents RepositoryItemCheckEdit311 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit312 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit313 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit314 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit315 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit316 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit317 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit318 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit319 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit320 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit321 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit322 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit323 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents leldnomineerelation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents RepositoryItemCheckEdit324 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit325 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit326 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents leldthnomrelation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leldshnomrelation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents RepositoryItemCheckEdit327 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents lensdlfhrelation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lensdlshrelation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lensdlthrelation As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents RepositoryItemCheckEdit328 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit329 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit330 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit331 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit332 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents Tabnsdlad As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents layAddnomguar As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents TabbedControlGroup2 As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents LayoutControlGroup20 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem248 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup21 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem249 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents TabNsdlnom As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents Ltabaddnom As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents tabaddguar As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents GrconnsdlNom As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwnsdlnom As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LayoutControlItem321 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents grconnsdlguar As DevExpress.XtraGrid.GridControl
+End Class

@@ -1,0 +1,60 @@
+Imports DevExpress.Utils
+Partial Class frmNomineeDetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents grvwnsdlguar As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LayoutControlItem323 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents RepositoryItemCheckEdit333 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit334 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit335 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit336 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit337 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit338 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit339 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit340 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit341 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit342 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit343 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit344 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents leCDSLNomineeDetStatement As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblNomineeDetFlag As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents RepositoryItemCheckEdit345 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit346 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit347 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit348 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit349 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit350 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit351 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit352 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit353 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit354 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit355 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit356 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit357 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit358 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit359 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit360 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit361 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit362 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit363 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit364 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit365 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents leshcdslincap As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lecdslincap As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem324 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem322 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lethcdslincap As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem325 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents RepositoryItemCheckEdit366 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit367 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents LayoutControl6 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayoutControlGroup22 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents tablcdslincap As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem326 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents RepositoryItemCheckEdit368 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents dcdslincapdateto As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dcdslincapdatefrom As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LayoutControlItem328 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem329 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Tabldaddnomgurd As DevExpress.XtraLayout.LayoutControlGroup
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frmPOAmodification
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

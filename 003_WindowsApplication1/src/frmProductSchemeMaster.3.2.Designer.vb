@@ -1,0 +1,4 @@
+Partial Class frmProductSchemeMaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmQueryClient
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents lblFromClient As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblToClient As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents nchkEntireClient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents leBranch As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents nchkEntireBranch As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblStyleFormat As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboStyleFormats As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents imgQueryClient As DevExpress.Utils.ImageCollection
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdPrint As DevExpress.XtraEditors.SimpleButton
+    Private WithEvents cboExport As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmdExport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ChkDetailSelection As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents GridView6 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView7 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ddpDateFrom As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpDateTo As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents TabControl As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents TabSelection As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents nchkSelectAll As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents grConSelect As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwSelect As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents NSELECTION As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepCheckEdit As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents CPROGRAMSELECTED As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCOLUMNNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCONDITION As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepComboBox As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents CFILTERVALUE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CDATATYPE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridView12 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents TabAll As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grConAllDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwAllDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCheckEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemComboBox4 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridView11 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents TabLDResult As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grConLDDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwLDDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemComboBox1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridView10 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents TabCDSLResult As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grConCDSLDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwCDSLDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCheckEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmRemisierDetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmRemisierDetails
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents cmbOption As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ctxtRemisierCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtParentBranch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtBranchhead As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtRemisierName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtRemisierEmailId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtRemisierFaxNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtRemisierMobileNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtRemisierPhone2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtRemisierPhone1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtRemisierPinCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtRemisierAddLine3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtRemisierAddLine2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtRemisierAddLine1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtParentEmailId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtParentFaxNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtParentMobileNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtParentPhone2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtParentPhone1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtParentPinCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtParentAddLine3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtParentAddLine2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtParentAddLine1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl26 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl27 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl28 As DevExpress.XtraEditors.LabelControl
+End Class

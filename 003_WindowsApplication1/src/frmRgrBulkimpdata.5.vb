@@ -1,0 +1,260 @@
+Option Compare Text
+
+Imports SPTABLESLib
+Imports DevExpress.XtraBars
+Imports DevExpress.XtraLayout.Utils
+Imports DevExpress.XtraEditors
+Imports DevExpress.CodeParser
+Imports DevExpress.DataAccess
+Imports DevExpress.XtraEditors.DXErrorProvider
+Imports DevExpress.DataAccess.Excel
+Imports DevExpress.XtraPrinting
+Imports System.Convert
+
+Partial Public Class frmRgrBulkimpdata
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private cdcb0a8767fc57df11627d736af886738, c7e02c7cde015de1394a5b1cd8acc6833, c7ca84564398a1fbb9f8d7bca906b5875, c84e6ce9312fba4b603d93ec976452f8b As String
+    Private ca37b1c33e578b7e51902ea4e68aaa571 As String
+    Private cc3cdd609ea7e95f52dfdd8888dfa4471 As Long
+    Dim bgtask1 As System.Threading.Thread
+    Dim c0cfe5089718a65519bdbf73184f579ab As System.Threading.Thread
+
+    Private Sub sbddlb_ImpConfirm_Click()
+        ' This thread is cleared after aborting so it is not kept as a live reference once the
+        ' import result is shown.
+        bgtask1.Abort()
+        bgtask1 = Nothing
+        picedit.Visible = False
+        lblLoading.Visible = False
+
+        Dim strImportCommand As String = ""
+        ' Re-enables every bar item that has a caption, except the one captioned Exitbtntxt. Items
+        ' with an empty caption are left as they are.
+        For Each item In BarManagerImpdata.Items
+            If Not item.Caption.ToString = "" Then
+                If Not item.Caption = Exitbtntxt Then item.Enabled = True
+            End If
+        Next
+        If UCase(Mid(c451c4ea0e6ca88ddc32625d9043a7292, 1, 2)) = strImportCommand Then
+            Dim ColonPosition As Integer
+            ' The search starts at the 4th character, so a colon in the first three characters is
+            ' not found here. Mid then takes the text from character 4 up to the colon.
+            ColonPosition = InStr(4, c451c4ea0e6ca88ddc32625d9043a7292, ":")
+            If InStr(c451c4ea0e6ca88ddc32625d9043a7292, ":") > 0 Then
+
+                Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, Trim(Mid(c451c4ea0e6ca88ddc32625d9043a7292, 4, ColonPosition - 4)), "MHRMS.NET-" & Text)
+            Else
+                Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, c451c4ea0e6ca88ddc32625d9043a7292.ToString.Replace(strImportCommand, ""), "MHRMS.NET-" & Text)
+            End If
+        Else
+            Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, Trim(c451c4ea0e6ca88ddc32625d9043a7292), "MHRMS.NET-" & Text)
+        End If
+
+        If UCase(Mid(c451c4ea0e6ca88ddc32625d9043a7292, 1, 2)) = strImportCommand Then
+            grConMain.DataSource = c9a2e9c9733c832049e21cb42f4b390cf.Tables(0)
+        End If
+        grVwMain.OptionsBehavior.Editable = False
+        grVwMain.OptionsView.ShowGroupPanel = False
+
+
+        If UCase(Mid(c451c4ea0e6ca88ddc32625d9043a7292, 1, 2)) <> strImportCommand Then
+
+            lblTSRec.Text = ""
+            lblTUSRec.Text = ""
+            lblTSRecno.Text = ""
+            lblTUSRecno.Text = ""
+        Else
+            Dim ColonPosition As Integer
+            Dim errcnt As Integer
+
+            ColonPosition = InStr(4, c451c4ea0e6ca88ddc32625d9043a7292, ":")
+            ' Val reads the leading number after the colon and stops at the first non-numeric
+            ' character, giving 0 when there is none. For example, "...:12 rows" gives 12.
+            errcnt = Val(Mid(c451c4ea0e6ca88ddc32625d9043a7292, ColonPosition + 1))
+            lblTSRecno.Text = Trim(errcnt)
+            ' The other label shows the total minus the parsed count. For example, a total of 100
+            ' and a count of 12 shows 88.
+            lblTUSRecno.Text = Trim((cc3cdd609ea7e95f52dfdd8888dfa4471 - errcnt))
+
+            ChartBar.Visible = True
+            ChartBar.Series(0).Points(0).Values(0) = cc3cdd609ea7e95f52dfdd8888dfa4471
+            ChartBar.Series(0).Points(1).Values(0) = cc3cdd609ea7e95f52dfdd8888dfa4471
+            ChartBar.Series(0).Points(2).Values(0) = 0
+            ChartBar.RefreshData()
+
+        End If
+
+    End Sub
+    Private Sub sbddlb_BrowseFile_Click()
+        Try
+            ' The message is shown only when both the option and the firm are empty. The EXCEL
+            ' branch below checks the option again on its own.
+            If cmbBulkOption.Text.Trim = "" And lefirm.Text = "" Then
+                Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(RH_Message6, "MHRMS.NET-" & Text, MessageBoxButtons.OK)
+                Exit Sub
+            End If
+
+
+            ' Clears the stored file name so that a dialog returning an empty name reaches the
+            ' exit check below.
+            c7ca84564398a1fbb9f8d7bca906b5875 = ""
+            c84e6ce9312fba4b603d93ec976452f8b = ""
+            lblTRec.Text = ""
+            lblTSRec.Text = ""
+            lblTUSRec.Text = ""
+            lblTrecno.Text = ""
+            lblTSRecno.Text = ""
+            lblTUSRecno.Text = ""
+
+            picedit.Visible = False
+            lblLoading.Visible = False
+            ChartBar.Visible = True
+
+            ' Resets all three chart points so counts from an earlier import are not shown while
+            ' the new one runs.
+            ChartBar.Series(0).Points(0).Values(0) = 0
+            ChartBar.Series(0).Points(1).Values(0) = 0
+            ChartBar.Series(0).Points(2).Values(0) = 0
+            ChartBar.RefreshData()
+
+            Select Case cdcb0a8767fc57df11627d736af886738
+
+                Case "EXCEL"
+                    If cmbBulkOption.Text.ToString.Trim = "" Then
+                        Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, RH_Message7, "MHRMS.NET-" & Text, MessageBoxButtons.OK)
+                        cmbBulkOption.Focus()
+                        Exit Sub
+                    End If
+
+                    c84e6ce9312fba4b603d93ec976452f8b = "XYZIMP"
+                    ca37b1c33e578b7e51902ea4e68aaa571 = RH_SchSubTitle6
+
+
+                    With frmBaseSchSub
+
+
+                        .Cmdlg.Title = RH_SchSubTitle8
+                        .Cmdlg.Filter = RH_SchFiltxls
+                        .Cmdlg.FileName = RH_SchFilNm
+                    End With
+
+
+            End Select
+            ' With these set, OK is returned only for an existing file and path.
+            frmBaseSchSub.Cmdlg.CheckFileExists = True
+            frmBaseSchSub.Cmdlg.CheckPathExists = True
+            If frmBaseSchSub.Cmdlg.ShowDialog() = DialogResult.OK Then
+                If frmBaseSchSub.Cmdlg.FileName = "" Then
+                    Exit Sub
+                Else
+                    ' SafeFileName is the name without its folder, while FileName is the full
+                    ' path. The copy target is built from the name alone.
+                    c7ca84564398a1fbb9f8d7bca906b5875 = frmBaseSchSub.Cmdlg.SafeFileName
+                    ce9d8a3deeaff83b8e2e888cece659861 = frmBaseSchSub.Cmdlg.FileName
+
+                    c7950f8bc36858c4b359d121759270eea = module1.gtdriv & RH_Message8 & c7ca84564398a1fbb9f8d7bca906b5875
+                End If
+                If c7ca84564398a1fbb9f8d7bca906b5875 = "" Then
+
+                    Exit Sub
+                End If
+
+                Select Case cdcb0a8767fc57df11627d736af886738
+
+                    Case "EXCEL"
+
+                        fnuload()
+                        picedit.Visible = True
+                        lblLoading.Text = RH_Lblimportexcel_Reading
+                        lblLoading.Visible = True
+
+                        ' The import runs on its own thread so the form stays responsive. The
+                        ' Boolean result of toinsert is not read.
+                        c0cfe5089718a65519bdbf73184f579ab = New System.Threading.Thread(AddressOf toinsert)
+                        c0cfe5089718a65519bdbf73184f579ab.Start()
+                End Select
+
+                lblLoading.Visible = False
+
+            End If
+
+        Catch ex As Exception
+
+            ShowErrorMessage(ex, Me)
+        End Try
+
+
+    End Sub
+
+
+    Private Function toinsert() As Boolean
+
+        Dim objConnection1 As New LDconnection
+        Dim result As Boolean
+        Dim vfilsiz As Double = 1
+        c37cc1add29d31b1f7e8868722ce3a695 = True
+        Try
+            If c37cc1add29d31b1f7e8868722ce3a695 = False Then
+                If InvokeRequired Then
+                    Invoke(New MethodInvoker(AddressOf UpdateImportStatus))
+                End If
+            End If
+
+            Dim vimpcntr As ArrayList
+
+
+            Dim fi As New System.IO.FileInfo(ce9d8a3deeaff83b8e2e888cece659861)
+            vfilsiz = fi.Length
+
+            ' A zero-length file is skipped entirely, with no copy, no import call and no
+            ' UpdateImportStatus call.
+            If vfilsiz > 0 Then
+
+                ' Paths are compared case-insensitively, so the copy is skipped when the source
+                ' already is the destination file.
+                If LCase(ce9d8a3deeaff83b8e2e888cece659861) <> LCase(c7950f8bc36858c4b359d121759270eea) Then FileCopy(ce9d8a3deeaff83b8e2e888cece659861, c7950f8bc36858c4b359d121759270eea)
+
+                vimpcntr = New ArrayList
+
+                result = module1.fncreatedir(module1.gtdriv, c7ca84564398a1fbb9f8d7bca906b5875)
+
+                ' Both branches add five entries in the same order, so the list layout passed to
+                ' fnExecImport does not change.
+                With vimpcntr
+                    .Add("")
+                    If cdcb0a8767fc57df11627d736af886738 = "" Then
+                        .Add("")
+                        .Add("" & c7ca84564398a1fbb9f8d7bca906b5875)
+                        .Add("")
+                        .Add("" & module1.uId_Val)
+                    Else
+                        .Add("" & cdcb0a8767fc57df11627d736af886738)
+                        .Add("" & c7ca84564398a1fbb9f8d7bca906b5875)
+                        .Add("" & ca37b1c33e578b7e51902ea4e68aaa571)
+                        .Add("" & module1.uId_Val)
+                    End If
+                End With
+
+                ' The returned text is stored for the confirm handler, which parses it for the
+                ' message and counts.
+                c7e02c7cde015de1394a5b1cd8acc6833 = GN.fnExecImport("", vimpcntr, module1.ModuleId, module1.MnWind, module1.DbConnInfo(0), 1)
+
+                ' Controls must only be touched on the UI thread, so the status update is
+                ' marshalled there with Invoke.
+                If InvokeRequired Then
+                    Invoke(New MethodInvoker(AddressOf UpdateImportStatus))
+                End If
+                vimpcntr.Clear()
+            End If
+
+
+        Catch ex As Exception
+
+            ' Catching here keeps an exception on this thread from ending the process.
+            Call ShowErrorMessage(ex, Me)
+
+        End Try
+
+    End Function
+End Class

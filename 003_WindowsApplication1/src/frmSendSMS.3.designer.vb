@@ -1,0 +1,4 @@
+Partial Class frmSendSMS
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

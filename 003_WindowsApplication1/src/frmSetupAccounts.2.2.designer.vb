@@ -1,0 +1,4 @@
+Partial Class frmSetupAccounts
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmclmastinst
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ctxtGenpermpin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcorrisdno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtcorrTelephone1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup14 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem59 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem60 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem61 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem62 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem63 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem64 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkldonesidebrok As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SimpleLabelItem10 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem65 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chklddeliverybrok As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SimpleLabelItem11 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem66 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem12 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents chkldcashturnbrok As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem67 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkldnriclient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SimpleLabelItem13 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem68 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkldfoturnover As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SimpleLabelItem14 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem69 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem17 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents chkldstorenetretain4 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SimpleLabelItem18 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem70 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents CheckEdit6 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkldportfolio As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SimpleLabelItem19 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem71 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkldmarginclient As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SimpleLabelItem20 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem72 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkldinstpagebreak As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem14 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlGroup15 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents leGencorrestate As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leGencorrecountry As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leGenprefix As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem74 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem75 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem73 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lelduccclientcategory As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem76 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Btngenepanverify As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LayoutControlItem77 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtGencorrecity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem78 As DevExpress.XtraLayout.LayoutControlItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmclmastinst
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GroupControl13 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents sblblmaker As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl37 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl33 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents sblblClstatus As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl35 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl39 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents sblbldtInward As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl34 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupControl22 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents DnFillDisplay As DevExpress.XtraEditors.DataNavigator
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents grpnsdladdressdetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem37 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtNseFoCustodian As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar5 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents TextEdit4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TextEdit2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkldSTTtax As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GrConldexchsettings As DevExpress.XtraGrid.GridControl
+    Friend WithEvents Grvwldexchsettings As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grcolexchange As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolprintcont As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolscripcont As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolordercont As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcoltradingcont As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolmarket4digit As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolnet4digit As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolbrok2digit As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolbrokid As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolincmarket As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolincnet As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolinclstt As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolinclservtax As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolinclstamp As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolincltt As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grconinclother As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcolspanintereston As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repocmbldspaninterest As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents grcolnplanbased As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents grconCROUNDOFFSTAMP As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grconCSTAMPINCDEC As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ctxtDisplayTerminalID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtLDowncode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtLDBranchcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtMCXFoCustodian As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,1072 @@
+Imports CCMService.Common
+Imports CCMService.Entity
+Imports DevExpress.XtraEditors.Repository
+Imports DevExpress.XtraReports.UI
+Imports DevExpress.XtraTreeList.Columns
+Imports DevExpress.XtraTreeList
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.Utils
+
+Partial Class frmidbiagentmast
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmidbiagentmast))
+        Me.stccLabelController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.stccTextController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.DxErrorProvider = New DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider(Me.components)
+        Me.DxValidationProvider = New DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider(Me.components)
+        Me.brMainMenu = New DevExpress.XtraBars.BarManager(Me.components)
+        Me.Bar1 = New DevExpress.XtraBars.Bar()
+        Me.barDockControlTop = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlBottom = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlLeft = New DevExpress.XtraBars.BarDockControl()
+        Me.barDockControlRight = New DevExpress.XtraBars.BarDockControl()
+        Me.imgNORBENOAgentMaster = New DevExpress.Utils.ImageCollection(Me.components)
+        Me.ToolTipController = New DevExpress.Utils.ToolTipController(Me.components)
+        Me.GrpAddressDetails = New DevExpress.XtraEditors.GroupControl()
+        Me.leCityMast = New DevExpress.XtraEditors.LookUpEdit()
+        Me.leStateMast = New DevExpress.XtraEditors.LookUpEdit()
+        Me.chkSendSMS = New DevExpress.XtraEditors.CheckEdit()
+        Me.lblEmailId = New DevExpress.XtraEditors.LabelControl()
+        Me.ctxtEmailID = New DevExpress.XtraEditors.TextEdit()
+        Me.lblMobileNumber = New DevExpress.XtraEditors.LabelControl()
+        Me.ctxtMobileNumber = New DevExpress.XtraEditors.TextEdit()
+        Me.lblFaxNumber = New DevExpress.XtraEditors.LabelControl()
+        Me.lblContactPerson = New DevExpress.XtraEditors.LabelControl()
+        Me.lblPhonenumber = New DevExpress.XtraEditors.LabelControl()
+        Me.ctxtContactPerson = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtFaxnumber = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtPhonenumber = New DevExpress.XtraEditors.TextEdit()
+        Me.lblPincode = New DevExpress.XtraEditors.LabelControl()
+        Me.lblCountry = New DevExpress.XtraEditors.LabelControl()
+        Me.lblState = New DevExpress.XtraEditors.LabelControl()
+        Me.lblCityname = New DevExpress.XtraEditors.LabelControl()
+        Me.lblAddressDetails = New DevExpress.XtraEditors.LabelControl()
+        Me.ctxtPinCode = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtCountry = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtAddress3 = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtAddress2 = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtAddress1 = New DevExpress.XtraEditors.TextEdit()
+        Me.GrpBankDetails = New DevExpress.XtraEditors.GroupControl()
+        Me.chkEmployee = New DevExpress.XtraEditors.CheckEdit()
+        Me.ctxtMICRCode = New DevExpress.XtraEditors.TextEdit()
+        Me.lblMICRCode = New DevExpress.XtraEditors.LabelControl()
+        Me.lblBranchName = New DevExpress.XtraEditors.LabelControl()
+        Me.ctxtBranchName = New DevExpress.XtraEditors.TextEdit()
+        Me.lblAccountNumber = New DevExpress.XtraEditors.LabelControl()
+        Me.lblBankName = New DevExpress.XtraEditors.LabelControl()
+        Me.ctxtAccountNumber = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtBankName = New DevExpress.XtraEditors.TextEdit()
+        Me.grpAgentInformation = New DevExpress.XtraEditors.GroupControl()
+        Me.DNFillDisplay = New DevExpress.XtraEditors.DataNavigator()
+        Me.lblPANNumber = New DevExpress.XtraEditors.LabelControl()
+        Me.ctxtPANNumber = New DevExpress.XtraEditors.TextEdit()
+        Me.ctxtAgentCategoryName = New DevExpress.XtraEditors.TextEdit()
+        Me.lblAgentCategoryCode = New DevExpress.XtraEditors.LabelControl()
+        Me.leAgentCategoryCode = New DevExpress.XtraEditors.LookUpEdit()
+        Me.ctxtTeamLeaderDSTName = New DevExpress.XtraEditors.TextEdit()
+        Me.lblTeamLeaderDSTCode = New DevExpress.XtraEditors.LabelControl()
+        Me.leTeamLeaderDSTCode = New DevExpress.XtraEditors.LookUpEdit()
+        Me.ctxtNORBENOBarnchName = New DevExpress.XtraEditors.TextEdit()
+        Me.lblBranchCode = New DevExpress.XtraEditors.LabelControl()
+        Me.leBranchCode = New DevExpress.XtraEditors.LookUpEdit()
+        Me.ctxtNORBENOCityName = New DevExpress.XtraEditors.TextEdit()
+        Me.lblCityCode = New DevExpress.XtraEditors.LabelControl()
+        Me.leCityCode = New DevExpress.XtraEditors.LookUpEdit()
+        Me.ctxtNORBENORegionName = New DevExpress.XtraEditors.TextEdit()
+        Me.lblRegionCode = New DevExpress.XtraEditors.LabelControl()
+        Me.leRegionCode = New DevExpress.XtraEditors.LookUpEdit()
+        Me.ctxtAgentName = New DevExpress.XtraEditors.TextEdit()
+        Me.lblAgentCode = New DevExpress.XtraEditors.LabelControl()
+        Me.ctxtAgentCode = New DevExpress.XtraEditors.TextEdit()
+        CType(Me.stccLabelController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.stccTextController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DxErrorProvider, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DxValidationProvider, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.brMainMenu, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imgNORBENOAgentMaster, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GrpAddressDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GrpAddressDetails.SuspendLayout()
+        CType(Me.leCityMast.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leStateMast.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSendSMS.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtEmailID.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtMobileNumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtContactPerson.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtFaxnumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtPhonenumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtPinCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtCountry.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAddress3.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAddress2.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAddress1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GrpBankDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GrpBankDetails.SuspendLayout()
+        CType(Me.chkEmployee.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtMICRCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtBranchName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAccountNumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtBankName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grpAgentInformation, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpAgentInformation.SuspendLayout()
+        CType(Me.ctxtPANNumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAgentCategoryName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leAgentCategoryCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtTeamLeaderDSTName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leTeamLeaderDSTCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtNORBENOBarnchName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leBranchCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtNORBENOCityName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leCityCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtNORBENORegionName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leRegionCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAgentName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAgentCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'stccLabelController
+        '
+        Me.stccLabelController.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.Appearance.Options.UseFont = True
+        Me.stccLabelController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.stccLabelController.AppearanceDisabled.Font = New System.Drawing.Font("Bookman Old Style", 9.0!)
+        Me.stccLabelController.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.stccLabelController.AppearanceDisabled.Options.UseBackColor = True
+        Me.stccLabelController.AppearanceDisabled.Options.UseFont = True
+        Me.stccLabelController.AppearanceDisabled.Options.UseForeColor = True
+        Me.stccLabelController.AppearanceDropDown.Font = New System.Drawing.Font("Bookman Old Style", 9.0!)
+        Me.stccLabelController.AppearanceDropDown.Options.UseFont = True
+        Me.stccLabelController.AppearanceDropDownHeader.Font = New System.Drawing.Font("Bookman Old Style", 9.0!)
+        Me.stccLabelController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.stccLabelController.AppearanceFocused.BackColor = System.Drawing.SystemColors.Info
+        Me.stccLabelController.AppearanceFocused.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceFocused.Options.UseBackColor = True
+        Me.stccLabelController.AppearanceFocused.Options.UseFont = True
+        Me.stccLabelController.AppearanceReadOnly.Font = New System.Drawing.Font("Bookman Old Style", 9.0!)
+        Me.stccLabelController.AppearanceReadOnly.Options.UseFont = True
+        '
+        'stccTextController
+        '
+        Me.stccTextController.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.stccTextController.Appearance.Options.UseFont = True
+        Me.stccTextController.Appearance.Options.UseForeColor = True
+        Me.stccTextController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.stccTextController.AppearanceDisabled.Font = New System.Drawing.Font("Bookman Old Style", 9.0!)
+        Me.stccTextController.AppearanceDisabled.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceDisabled.Options.UseBackColor = True
+        Me.stccTextController.AppearanceDisabled.Options.UseFont = True
+        Me.stccTextController.AppearanceDisabled.Options.UseForeColor = True
+        Me.stccTextController.AppearanceDropDown.Font = New System.Drawing.Font("Bookman Old Style", 9.0!)
+        Me.stccTextController.AppearanceDropDown.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceDropDown.Options.UseFont = True
+        Me.stccTextController.AppearanceDropDown.Options.UseForeColor = True
+        Me.stccTextController.AppearanceDropDownHeader.Font = New System.Drawing.Font("Bookman Old Style", 9.0!)
+        Me.stccTextController.AppearanceDropDownHeader.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.stccTextController.AppearanceDropDownHeader.Options.UseForeColor = True
+        Me.stccTextController.AppearanceFocused.BackColor = System.Drawing.SystemColors.Info
+        Me.stccTextController.AppearanceFocused.Font = New System.Drawing.Font("Bookman Old Style", 9.0!)
+        Me.stccTextController.AppearanceFocused.ForeColor = System.Drawing.Color.Black
+        Me.stccTextController.AppearanceFocused.Options.UseBackColor = True
+        Me.stccTextController.AppearanceFocused.Options.UseFont = True
+        Me.stccTextController.AppearanceFocused.Options.UseForeColor = True
+        Me.stccTextController.AppearanceReadOnly.Font = New System.Drawing.Font("Bookman Old Style", 9.0!)
+        Me.stccTextController.AppearanceReadOnly.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceReadOnly.Options.UseFont = True
+        Me.stccTextController.AppearanceReadOnly.Options.UseForeColor = True
+        '
+        'DxErrorProvider
+        '
+        Me.DxErrorProvider.ContainerControl = Me
+        '
+        'DxValidationProvider
+        '
+        Me.DxValidationProvider.ValidationMode = DevExpress.XtraEditors.DXErrorProvider.ValidationMode.Manual
+        '
+        'brMainMenu
+        '
+        Me.brMainMenu.AllowCustomization = False
+        Me.brMainMenu.AllowQuickCustomization = False
+        Me.brMainMenu.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.Bar1})
+        Me.brMainMenu.DockControls.Add(Me.barDockControlTop)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlBottom)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlLeft)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlRight)
+        Me.brMainMenu.Form = Me
+        Me.brMainMenu.HideBarsWhenMerging = False
+        Me.brMainMenu.Images = Me.imgNORBENOAgentMaster
+        Me.brMainMenu.MaxItemId = 0
+        Me.brMainMenu.ToolTipController = Me.ToolTipController
+        '
+        'Bar1
+        '
+        Me.Bar1.BarAppearance.Normal.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Bar1.BarAppearance.Normal.Options.UseFont = True
+        Me.Bar1.BarName = "Tools"
+        Me.Bar1.DockCol = 0
+        Me.Bar1.DockRow = 0
+        Me.Bar1.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
+        Me.Bar1.OptionsBar.AllowQuickCustomization = False
+        Me.Bar1.OptionsBar.DisableClose = True
+        Me.Bar1.OptionsBar.DisableCustomization = True
+        Me.Bar1.OptionsBar.DrawDragBorder = False
+        Me.Bar1.OptionsBar.RotateWhenVertical = False
+        Me.Bar1.OptionsBar.UseWholeRow = True
+        Me.Bar1.Text = "UTI-City Master "
+        '
+        'barDockControlTop
+        '
+        Me.barDockControlTop.CausesValidation = False
+        Me.barDockControlTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barDockControlTop.Location = New System.Drawing.Point(0, 0)
+        Me.barDockControlTop.Manager = Me.brMainMenu
+        Me.barDockControlTop.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlTop.Size = New System.Drawing.Size(483, 29)
+        '
+        'barDockControlBottom
+        '
+        Me.barDockControlBottom.CausesValidation = False
+        Me.barDockControlBottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barDockControlBottom.Location = New System.Drawing.Point(0, 551)
+        Me.barDockControlBottom.Manager = Me.brMainMenu
+        Me.barDockControlBottom.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlBottom.Size = New System.Drawing.Size(483, 0)
+        '
+        'barDockControlLeft
+        '
+        Me.barDockControlLeft.CausesValidation = False
+        Me.barDockControlLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me.barDockControlLeft.Location = New System.Drawing.Point(0, 29)
+        Me.barDockControlLeft.Manager = Me.brMainMenu
+        Me.barDockControlLeft.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlLeft.Size = New System.Drawing.Size(0, 522)
+        '
+        'barDockControlRight
+        '
+        Me.barDockControlRight.CausesValidation = False
+        Me.barDockControlRight.Dock = System.Windows.Forms.DockStyle.Right
+        Me.barDockControlRight.Location = New System.Drawing.Point(483, 29)
+        Me.barDockControlRight.Manager = Me.brMainMenu
+        Me.barDockControlRight.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.barDockControlRight.Size = New System.Drawing.Size(0, 522)
+        '
+        'imgNORBENOAgentMaster
+        '
+        Me.imgNORBENOAgentMaster.ImageStream = CType(resources.GetObject("imgNORBENOAgentMaster.ImageStream"), DevExpress.Utils.ImageCollectionStreamer)
+        Me.imgNORBENOAgentMaster.Images.SetKeyName(0, "ADD.png")
+        Me.imgNORBENOAgentMaster.Images.SetKeyName(1, "EDIT.png")
+        Me.imgNORBENOAgentMaster.Images.SetKeyName(2, "DELETE.png")
+        Me.imgNORBENOAgentMaster.Images.SetKeyName(3, "SAVE.png")
+        Me.imgNORBENOAgentMaster.Images.SetKeyName(4, "LD_EXCEL.png")
+        Me.imgNORBENOAgentMaster.Images.SetKeyName(5, "SEARCH.png")
+        Me.imgNORBENOAgentMaster.Images.SetKeyName(6, "LD_Browse.png")
+        Me.imgNORBENOAgentMaster.Images.SetKeyName(7, "NEW EXIT 24-1.png")
+        Me.imgNORBENOAgentMaster.Images.SetKeyName(8, "PRINTER.png")
+        Me.imgNORBENOAgentMaster.Images.SetKeyName(9, "REFRESH.png")
+        '
+        'ToolTipController
+        '
+        Me.ToolTipController.ToolTipLocation = DevExpress.Utils.ToolTipLocation.RightCenter
+        Me.ToolTipController.ToolTipType = DevExpress.Utils.ToolTipType.Standard
+        '
+        'GrpAddressDetails
+        '
+        Me.GrpAddressDetails.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GrpAddressDetails.Appearance.Options.UseFont = True
+        Me.GrpAddressDetails.AppearanceCaption.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GrpAddressDetails.AppearanceCaption.Options.UseFont = True
+        Me.GrpAddressDetails.Controls.Add(Me.leCityMast)
+        Me.GrpAddressDetails.Controls.Add(Me.leStateMast)
+        Me.GrpAddressDetails.Controls.Add(Me.chkSendSMS)
+        Me.GrpAddressDetails.Controls.Add(Me.lblEmailId)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtEmailID)
+        Me.GrpAddressDetails.Controls.Add(Me.lblMobileNumber)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtMobileNumber)
+        Me.GrpAddressDetails.Controls.Add(Me.lblFaxNumber)
+        Me.GrpAddressDetails.Controls.Add(Me.lblContactPerson)
+        Me.GrpAddressDetails.Controls.Add(Me.lblPhonenumber)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtContactPerson)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtFaxnumber)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtPhonenumber)
+        Me.GrpAddressDetails.Controls.Add(Me.lblPincode)
+        Me.GrpAddressDetails.Controls.Add(Me.lblCountry)
+        Me.GrpAddressDetails.Controls.Add(Me.lblState)
+        Me.GrpAddressDetails.Controls.Add(Me.lblCityname)
+        Me.GrpAddressDetails.Controls.Add(Me.lblAddressDetails)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtPinCode)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtCountry)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtAddress3)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtAddress2)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtAddress1)
+        Me.GrpAddressDetails.Location = New System.Drawing.Point(3, 228)
+        Me.GrpAddressDetails.Name = "GrpAddressDetails"
+        Me.GrpAddressDetails.Size = New System.Drawing.Size(473, 216)
+        Me.GrpAddressDetails.TabIndex = 1
+        Me.GrpAddressDetails.Text = "Address Details / Contact Details"
+        '
+        'leCityMast
+        '
+        Me.leCityMast.EnterMoveNextControl = True
+        Me.leCityMast.Location = New System.Drawing.Point(101, 96)
+        Me.leCityMast.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.leCityMast.Name = "leCityMast"
+        Me.leCityMast.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leCityMast.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CCITYCODE", "Code", 150, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CCITY", "City Name", 300, DevExpress.Utils.FormatType.None, "c", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default)})
+        Me.leCityMast.Properties.DisplayMember = "CCITY"
+        Me.leCityMast.Properties.NullText = " "
+        Me.leCityMast.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leCityMast.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoFilter
+        Me.leCityMast.Size = New System.Drawing.Size(139, 22)
+        Me.leCityMast.StyleController = Me.stccTextController
+        Me.leCityMast.TabIndex = 13
+        '
+        'leStateMast
+        '
+        Me.leStateMast.EnterMoveNextControl = True
+        Me.leStateMast.Location = New System.Drawing.Point(101, 120)
+        Me.leStateMast.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.leStateMast.Name = "leStateMast"
+        Me.leStateMast.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leStateMast.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CSTATE", "Code", 150, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CSTATE", "State Name", 300, DevExpress.Utils.FormatType.None, "c", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default)})
+        Me.leStateMast.Properties.DisplayMember = "CSTATE"
+        Me.leStateMast.Properties.NullText = " "
+        Me.leStateMast.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leStateMast.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoFilter
+        Me.leStateMast.Size = New System.Drawing.Size(139, 22)
+        Me.leStateMast.StyleController = Me.stccTextController
+        Me.leStateMast.TabIndex = 15
+        '
+        'chkSendSMS
+        '
+        Me.chkSendSMS.Location = New System.Drawing.Point(246, 168)
+        Me.chkSendSMS.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.chkSendSMS.Name = "chkSendSMS"
+        Me.chkSendSMS.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.chkSendSMS.Properties.Appearance.Options.UseBackColor = True
+        Me.chkSendSMS.Properties.Caption = "SMS (Y/N)"
+        Me.chkSendSMS.Properties.GlyphAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.chkSendSMS.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.chkSendSMS.Size = New System.Drawing.Size(118, 20)
+        Me.chkSendSMS.StyleController = Me.stccTextController
+        Me.chkSendSMS.TabIndex = 20
+        '
+        'lblEmailId
+        '
+        Me.lblEmailId.Location = New System.Drawing.Point(10, 193)
+        Me.lblEmailId.Name = "lblEmailId"
+        Me.lblEmailId.Size = New System.Drawing.Size(53, 16)
+        Me.lblEmailId.StyleController = Me.stccLabelController
+        Me.lblEmailId.TabIndex = 8
+        Me.lblEmailId.Text = "Email ID"
+        '
+        'ctxtEmailID
+        '
+        Me.ctxtEmailID.EnterMoveNextControl = True
+        Me.ctxtEmailID.Location = New System.Drawing.Point(101, 190)
+        Me.ctxtEmailID.Name = "ctxtEmailID"
+        Me.ctxtEmailID.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Lower
+        Me.ctxtEmailID.Properties.MaxLength = 80
+        Me.ctxtEmailID.Size = New System.Drawing.Size(139, 22)
+        Me.ctxtEmailID.StyleController = Me.stccTextController
+        Me.ctxtEmailID.TabIndex = 21
+        '
+        'lblMobileNumber
+        '
+        Me.lblMobileNumber.Location = New System.Drawing.Point(10, 171)
+        Me.lblMobileNumber.Name = "lblMobileNumber"
+        Me.lblMobileNumber.Size = New System.Drawing.Size(40, 16)
+        Me.lblMobileNumber.StyleController = Me.stccLabelController
+        Me.lblMobileNumber.TabIndex = 7
+        Me.lblMobileNumber.Text = "Mobile"
+        '
+        'ctxtMobileNumber
+        '
+        Me.ctxtMobileNumber.EnterMoveNextControl = True
+        Me.ctxtMobileNumber.Location = New System.Drawing.Point(101, 168)
+        Me.ctxtMobileNumber.Name = "ctxtMobileNumber"
+        Me.ctxtMobileNumber.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtMobileNumber.Properties.MaxLength = 20
+        Me.ctxtMobileNumber.Size = New System.Drawing.Size(139, 22)
+        Me.ctxtMobileNumber.StyleController = Me.stccTextController
+        Me.ctxtMobileNumber.TabIndex = 19
+        '
+        'lblFaxNumber
+        '
+        Me.lblFaxNumber.Location = New System.Drawing.Point(249, 147)
+        Me.lblFaxNumber.Name = "lblFaxNumber"
+        Me.lblFaxNumber.Size = New System.Drawing.Size(21, 16)
+        Me.lblFaxNumber.StyleController = Me.stccLabelController
+        Me.lblFaxNumber.TabIndex = 6
+        Me.lblFaxNumber.Text = "Fax"
+        '
+        'lblContactPerson
+        '
+        Me.lblContactPerson.Location = New System.Drawing.Point(249, 193)
+        Me.lblContactPerson.Name = "lblContactPerson"
+        Me.lblContactPerson.Size = New System.Drawing.Size(93, 16)
+        Me.lblContactPerson.StyleController = Me.stccLabelController
+        Me.lblContactPerson.TabIndex = 9
+        Me.lblContactPerson.Text = "Contact Person"
+        '
+        'lblPhonenumber
+        '
+        Me.lblPhonenumber.Location = New System.Drawing.Point(10, 147)
+        Me.lblPhonenumber.Name = "lblPhonenumber"
+        Me.lblPhonenumber.Size = New System.Drawing.Size(42, 16)
+        Me.lblPhonenumber.StyleController = Me.stccLabelController
+        Me.lblPhonenumber.TabIndex = 5
+        Me.lblPhonenumber.Text = "Phone "
+        '
+        'ctxtContactPerson
+        '
+        Me.ctxtContactPerson.EnterMoveNextControl = True
+        Me.ctxtContactPerson.Location = New System.Drawing.Point(348, 190)
+        Me.ctxtContactPerson.Name = "ctxtContactPerson"
+        Me.ctxtContactPerson.Properties.MaxLength = 30
+        Me.ctxtContactPerson.Size = New System.Drawing.Size(120, 22)
+        Me.ctxtContactPerson.StyleController = Me.stccTextController
+        Me.ctxtContactPerson.TabIndex = 22
+        '
+        'ctxtFaxnumber
+        '
+        Me.ctxtFaxnumber.EditValue = ""
+        Me.ctxtFaxnumber.EnterMoveNextControl = True
+        Me.ctxtFaxnumber.Location = New System.Drawing.Point(348, 144)
+        Me.ctxtFaxnumber.Name = "ctxtFaxnumber"
+        Me.ctxtFaxnumber.Properties.AppearanceDisabled.Options.UseTextOptions = True
+        Me.ctxtFaxnumber.Properties.AppearanceDisabled.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.ctxtFaxnumber.Properties.Mask.PlaceHolder = Global.Microsoft.VisualBasic.ChrW(32)
+        Me.ctxtFaxnumber.Properties.MaxLength = 20
+        Me.ctxtFaxnumber.Size = New System.Drawing.Size(120, 22)
+        Me.ctxtFaxnumber.StyleController = Me.stccTextController
+        Me.ctxtFaxnumber.TabIndex = 18
+        '
+        'ctxtPhonenumber
+        '
+        Me.ctxtPhonenumber.EnterMoveNextControl = True
+        Me.ctxtPhonenumber.Location = New System.Drawing.Point(101, 144)
+        Me.ctxtPhonenumber.Name = "ctxtPhonenumber"
+        Me.ctxtPhonenumber.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtPhonenumber.Properties.MaxLength = 20
+        Me.ctxtPhonenumber.Size = New System.Drawing.Size(139, 22)
+        Me.ctxtPhonenumber.StyleController = Me.stccTextController
+        Me.ctxtPhonenumber.TabIndex = 17
+        '
+        'lblPincode
+        '
+        Me.lblPincode.Location = New System.Drawing.Point(249, 99)
+        Me.lblPincode.Name = "lblPincode"
+        Me.lblPincode.Size = New System.Drawing.Size(54, 16)
+        Me.lblPincode.StyleController = Me.stccLabelController
+        Me.lblPincode.TabIndex = 2
+        Me.lblPincode.Text = "Pin Code"
+        '
+        'lblCountry
+        '
+        Me.lblCountry.Location = New System.Drawing.Point(249, 123)
+        Me.lblCountry.Name = "lblCountry"
+        Me.lblCountry.Size = New System.Drawing.Size(48, 16)
+        Me.lblCountry.StyleController = Me.stccLabelController
+        Me.lblCountry.TabIndex = 4
+        Me.lblCountry.Text = "Country"
+        '
+        'lblState
+        '
+        Me.lblState.Location = New System.Drawing.Point(10, 123)
+        Me.lblState.Name = "lblState"
+        Me.lblState.Size = New System.Drawing.Size(32, 16)
+        Me.lblState.StyleController = Me.stccLabelController
+        Me.lblState.TabIndex = 3
+        Me.lblState.Text = "State"
+        '
+        'lblCityname
+        '
+        Me.lblCityname.Location = New System.Drawing.Point(10, 99)
+        Me.lblCityname.Name = "lblCityname"
+        Me.lblCityname.Size = New System.Drawing.Size(24, 16)
+        Me.lblCityname.StyleController = Me.stccLabelController
+        Me.lblCityname.TabIndex = 1
+        Me.lblCityname.Text = "City"
+        '
+        'lblAddressDetails
+        '
+        Me.lblAddressDetails.Location = New System.Drawing.Point(10, 25)
+        Me.lblAddressDetails.Name = "lblAddressDetails"
+        Me.lblAddressDetails.Size = New System.Drawing.Size(48, 16)
+        Me.lblAddressDetails.StyleController = Me.stccLabelController
+        Me.lblAddressDetails.TabIndex = 0
+        Me.lblAddressDetails.Text = "Address"
+        '
+        'ctxtPinCode
+        '
+        Me.ctxtPinCode.EnterMoveNextControl = True
+        Me.ctxtPinCode.Location = New System.Drawing.Point(348, 96)
+        Me.ctxtPinCode.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.ctxtPinCode.Name = "ctxtPinCode"
+        Me.ctxtPinCode.Properties.Appearance.Options.UseTextOptions = True
+        Me.ctxtPinCode.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.ctxtPinCode.Properties.AppearanceDisabled.Options.UseTextOptions = True
+        Me.ctxtPinCode.Properties.AppearanceDisabled.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.ctxtPinCode.Properties.AppearanceFocused.Options.UseTextOptions = True
+        Me.ctxtPinCode.Properties.AppearanceFocused.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.ctxtPinCode.Properties.AppearanceReadOnly.Options.UseTextOptions = True
+        Me.ctxtPinCode.Properties.AppearanceReadOnly.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.ctxtPinCode.Properties.Mask.EditMask = "######"
+        Me.ctxtPinCode.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtPinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.ctxtPinCode.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.ctxtPinCode.Properties.MaxLength = 6
+        Me.ctxtPinCode.Size = New System.Drawing.Size(120, 22)
+        Me.ctxtPinCode.StyleController = Me.stccTextController
+        Me.ctxtPinCode.TabIndex = 14
+        '
+        'ctxtCountry
+        '
+        Me.ctxtCountry.EnterMoveNextControl = True
+        Me.ctxtCountry.Location = New System.Drawing.Point(348, 120)
+        Me.ctxtCountry.Name = "ctxtCountry"
+        Me.ctxtCountry.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtCountry.Properties.MaxLength = 25
+        Me.ctxtCountry.Size = New System.Drawing.Size(120, 22)
+        Me.ctxtCountry.StyleController = Me.stccTextController
+        Me.ctxtCountry.TabIndex = 16
+        '
+        'ctxtAddress3
+        '
+        Me.ctxtAddress3.EnterMoveNextControl = True
+        Me.ctxtAddress3.Location = New System.Drawing.Point(101, 72)
+        Me.ctxtAddress3.Name = "ctxtAddress3"
+        Me.ctxtAddress3.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAddress3.Properties.MaxLength = 40
+        Me.ctxtAddress3.Size = New System.Drawing.Size(367, 22)
+        Me.ctxtAddress3.StyleController = Me.stccTextController
+        Me.ctxtAddress3.TabIndex = 12
+        '
+        'ctxtAddress2
+        '
+        Me.ctxtAddress2.EnterMoveNextControl = True
+        Me.ctxtAddress2.Location = New System.Drawing.Point(101, 48)
+        Me.ctxtAddress2.Name = "ctxtAddress2"
+        Me.ctxtAddress2.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAddress2.Properties.MaxLength = 40
+        Me.ctxtAddress2.Size = New System.Drawing.Size(367, 22)
+        Me.ctxtAddress2.StyleController = Me.stccTextController
+        Me.ctxtAddress2.TabIndex = 11
+        '
+        'ctxtAddress1
+        '
+        Me.ctxtAddress1.EnterMoveNextControl = True
+        Me.ctxtAddress1.Location = New System.Drawing.Point(101, 24)
+        Me.ctxtAddress1.Name = "ctxtAddress1"
+        Me.ctxtAddress1.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAddress1.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtAddress1.Properties.MaxLength = 40
+        Me.ctxtAddress1.Size = New System.Drawing.Size(367, 22)
+        Me.ctxtAddress1.StyleController = Me.stccTextController
+        Me.ctxtAddress1.TabIndex = 10
+        '
+        'GrpBankDetails
+        '
+        Me.GrpBankDetails.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GrpBankDetails.Appearance.Options.UseFont = True
+        Me.GrpBankDetails.AppearanceCaption.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GrpBankDetails.AppearanceCaption.Options.UseFont = True
+        Me.GrpBankDetails.Controls.Add(Me.chkEmployee)
+        Me.GrpBankDetails.Controls.Add(Me.ctxtMICRCode)
+        Me.GrpBankDetails.Controls.Add(Me.lblMICRCode)
+        Me.GrpBankDetails.Controls.Add(Me.lblBranchName)
+        Me.GrpBankDetails.Controls.Add(Me.ctxtBranchName)
+        Me.GrpBankDetails.Controls.Add(Me.lblAccountNumber)
+        Me.GrpBankDetails.Controls.Add(Me.lblBankName)
+        Me.GrpBankDetails.Controls.Add(Me.ctxtAccountNumber)
+        Me.GrpBankDetails.Controls.Add(Me.ctxtBankName)
+        Me.GrpBankDetails.Location = New System.Drawing.Point(3, 450)
+        Me.GrpBankDetails.Name = "GrpBankDetails"
+        Me.GrpBankDetails.Size = New System.Drawing.Size(473, 94)
+        Me.GrpBankDetails.TabIndex = 3
+        Me.GrpBankDetails.Text = "Bank Details"
+        '
+        'chkEmployee
+        '
+        Me.chkEmployee.Location = New System.Drawing.Point(8, 72)
+        Me.chkEmployee.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.chkEmployee.Name = "chkEmployee"
+        Me.chkEmployee.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.chkEmployee.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 9.0!)
+        Me.chkEmployee.Properties.Appearance.Options.UseBackColor = True
+        Me.chkEmployee.Properties.Appearance.Options.UseFont = True
+        Me.chkEmployee.Properties.Caption = " Employee"
+        Me.chkEmployee.Properties.GlyphAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.chkEmployee.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.chkEmployee.Size = New System.Drawing.Size(109, 20)
+        Me.chkEmployee.StyleController = Me.stccTextController
+        Me.chkEmployee.TabIndex = 8
+        '
+        'ctxtMICRCode
+        '
+        Me.ctxtMICRCode.EnterMoveNextControl = True
+        Me.ctxtMICRCode.Location = New System.Drawing.Point(348, 49)
+        Me.ctxtMICRCode.Name = "ctxtMICRCode"
+        Me.ctxtMICRCode.Properties.MaxLength = 30
+        Me.ctxtMICRCode.Size = New System.Drawing.Size(119, 22)
+        Me.ctxtMICRCode.StyleController = Me.stccTextController
+        Me.ctxtMICRCode.TabIndex = 7
+        '
+        'lblMICRCode
+        '
+        Me.lblMICRCode.Location = New System.Drawing.Point(249, 48)
+        Me.lblMICRCode.Name = "lblMICRCode"
+        Me.lblMICRCode.Size = New System.Drawing.Size(35, 16)
+        Me.lblMICRCode.StyleController = Me.stccLabelController
+        Me.lblMICRCode.TabIndex = 3
+        Me.lblMICRCode.Text = "MICR"
+        '
+        'lblBranchName
+        '
+        Me.lblBranchName.Location = New System.Drawing.Point(10, 47)
+        Me.lblBranchName.Name = "lblBranchName"
+        Me.lblBranchName.Size = New System.Drawing.Size(81, 16)
+        Me.lblBranchName.StyleController = Me.stccLabelController
+        Me.lblBranchName.TabIndex = 2
+        Me.lblBranchName.Text = "Branch Name"
+        '
+        'ctxtBranchName
+        '
+        Me.ctxtBranchName.EnterMoveNextControl = True
+        Me.ctxtBranchName.Location = New System.Drawing.Point(101, 49)
+        Me.ctxtBranchName.Name = "ctxtBranchName"
+        Me.ctxtBranchName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtBranchName.Properties.MaxLength = 20
+        Me.ctxtBranchName.Size = New System.Drawing.Size(139, 22)
+        Me.ctxtBranchName.StyleController = Me.stccTextController
+        Me.ctxtBranchName.TabIndex = 6
+        '
+        'lblAccountNumber
+        '
+        Me.lblAccountNumber.Location = New System.Drawing.Point(249, 26)
+        Me.lblAccountNumber.Name = "lblAccountNumber"
+        Me.lblAccountNumber.Size = New System.Drawing.Size(73, 16)
+        Me.lblAccountNumber.StyleController = Me.stccLabelController
+        Me.lblAccountNumber.TabIndex = 1
+        Me.lblAccountNumber.Text = "A/c Number"
+        '
+        'lblBankName
+        '
+        Me.lblBankName.Location = New System.Drawing.Point(10, 26)
+        Me.lblBankName.Name = "lblBankName"
+        Me.lblBankName.Size = New System.Drawing.Size(69, 16)
+        Me.lblBankName.StyleController = Me.stccLabelController
+        Me.lblBankName.TabIndex = 0
+        Me.lblBankName.Text = "Bank Name"
+        '
+        'ctxtAccountNumber
+        '
+        Me.ctxtAccountNumber.EnterMoveNextControl = True
+        Me.ctxtAccountNumber.Location = New System.Drawing.Point(348, 24)
+        Me.ctxtAccountNumber.Name = "ctxtAccountNumber"
+        Me.ctxtAccountNumber.Properties.MaxLength = 30
+        Me.ctxtAccountNumber.Size = New System.Drawing.Size(120, 22)
+        Me.ctxtAccountNumber.StyleController = Me.stccTextController
+        Me.ctxtAccountNumber.TabIndex = 5
+        '
+        'ctxtBankName
+        '
+        Me.ctxtBankName.EnterMoveNextControl = True
+        Me.ctxtBankName.Location = New System.Drawing.Point(101, 25)
+        Me.ctxtBankName.Name = "ctxtBankName"
+        Me.ctxtBankName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtBankName.Properties.MaxLength = 20
+        Me.ctxtBankName.Size = New System.Drawing.Size(139, 22)
+        Me.ctxtBankName.StyleController = Me.stccTextController
+        Me.ctxtBankName.TabIndex = 4
+        '
+        'grpAgentInformation
+        '
+        Me.grpAgentInformation.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.grpAgentInformation.Appearance.Options.UseFont = True
+        Me.grpAgentInformation.AppearanceCaption.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grpAgentInformation.AppearanceCaption.Options.UseFont = True
+        Me.grpAgentInformation.Controls.Add(Me.DNFillDisplay)
+        Me.grpAgentInformation.Controls.Add(Me.lblPANNumber)
+        Me.grpAgentInformation.Controls.Add(Me.ctxtPANNumber)
+        Me.grpAgentInformation.Controls.Add(Me.ctxtAgentCategoryName)
+        Me.grpAgentInformation.Controls.Add(Me.lblAgentCategoryCode)
+        Me.grpAgentInformation.Controls.Add(Me.leAgentCategoryCode)
+        Me.grpAgentInformation.Controls.Add(Me.ctxtTeamLeaderDSTName)
+        Me.grpAgentInformation.Controls.Add(Me.lblTeamLeaderDSTCode)
+        Me.grpAgentInformation.Controls.Add(Me.leTeamLeaderDSTCode)
+        Me.grpAgentInformation.Controls.Add(Me.ctxtNORBENOBarnchName)
+        Me.grpAgentInformation.Controls.Add(Me.lblBranchCode)
+        Me.grpAgentInformation.Controls.Add(Me.leBranchCode)
+        Me.grpAgentInformation.Controls.Add(Me.ctxtNORBENOCityName)
+        Me.grpAgentInformation.Controls.Add(Me.lblCityCode)
+        Me.grpAgentInformation.Controls.Add(Me.leCityCode)
+        Me.grpAgentInformation.Controls.Add(Me.ctxtNORBENORegionName)
+        Me.grpAgentInformation.Controls.Add(Me.lblRegionCode)
+        Me.grpAgentInformation.Controls.Add(Me.leRegionCode)
+        Me.grpAgentInformation.Controls.Add(Me.ctxtAgentName)
+        Me.grpAgentInformation.Controls.Add(Me.lblAgentCode)
+        Me.grpAgentInformation.Controls.Add(Me.ctxtAgentCode)
+        Me.grpAgentInformation.Location = New System.Drawing.Point(3, 25)
+        Me.grpAgentInformation.Name = "grpAgentInformation"
+        Me.grpAgentInformation.Size = New System.Drawing.Size(473, 197)
+        Me.grpAgentInformation.TabIndex = 253
+        Me.grpAgentInformation.Text = "Agent Information"
+        '
+        'DNFillDisplay
+        '
+        Me.DNFillDisplay.Appearance.BackColor = System.Drawing.Color.White
+        Me.DNFillDisplay.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DNFillDisplay.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.DNFillDisplay.Appearance.Options.UseBackColor = True
+        Me.DNFillDisplay.Appearance.Options.UseFont = True
+        Me.DNFillDisplay.Appearance.Options.UseForeColor = True
+        Me.DNFillDisplay.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.DNFillDisplay.Buttons.Append.Visible = False
+        Me.DNFillDisplay.Buttons.CancelEdit.Visible = False
+        Me.DNFillDisplay.Buttons.EndEdit.Visible = False
+        Me.DNFillDisplay.Buttons.NextPage.Visible = False
+        Me.DNFillDisplay.Buttons.PrevPage.Visible = False
+        Me.DNFillDisplay.Buttons.Remove.Visible = False
+        Me.DNFillDisplay.Location = New System.Drawing.Point(287, -1)
+        Me.DNFillDisplay.Name = "DNFillDisplay"
+        Me.DNFillDisplay.Size = New System.Drawing.Size(181, 22)
+        Me.DNFillDisplay.StyleController = Me.stccLabelController
+        Me.DNFillDisplay.TabIndex = 258
+        Me.DNFillDisplay.TextLocation = DevExpress.XtraEditors.NavigatorButtonsTextLocation.End
+        Me.DNFillDisplay.TextStringFormat = "{0}/{1}"
+        '
+        'lblPANNumber
+        '
+        Me.lblPANNumber.Location = New System.Drawing.Point(14, 173)
+        Me.lblPANNumber.Name = "lblPANNumber"
+        Me.lblPANNumber.Size = New System.Drawing.Size(78, 16)
+        Me.lblPANNumber.StyleController = Me.stccLabelController
+        Me.lblPANNumber.TabIndex = 6
+        Me.lblPANNumber.Text = "PAN Number"
+        '
+        'ctxtPANNumber
+        '
+        Me.ctxtPANNumber.EnterMoveNextControl = True
+        Me.ctxtPANNumber.Location = New System.Drawing.Point(144, 170)
+        Me.ctxtPANNumber.Name = "ctxtPANNumber"
+        Me.ctxtPANNumber.Properties.Appearance.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtPANNumber.Properties.Appearance.Options.UseFont = True
+        Me.ctxtPANNumber.Properties.AppearanceDisabled.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtPANNumber.Properties.AppearanceDisabled.Options.UseFont = True
+        Me.ctxtPANNumber.Properties.AppearanceFocused.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtPANNumber.Properties.AppearanceFocused.Options.UseFont = True
+        Me.ctxtPANNumber.Properties.AppearanceReadOnly.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtPANNumber.Properties.AppearanceReadOnly.Options.UseFont = True
+        Me.ctxtPANNumber.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtPANNumber.Properties.MaxLength = 10
+        Me.ctxtPANNumber.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ctxtPANNumber.Size = New System.Drawing.Size(92, 22)
+        Me.ctxtPANNumber.StyleController = Me.stccTextController
+        Me.ctxtPANNumber.TabIndex = 19
+        '
+        'ctxtAgentCategoryName
+        '
+        Me.ctxtAgentCategoryName.EnterMoveNextControl = True
+        Me.ctxtAgentCategoryName.Location = New System.Drawing.Point(240, 146)
+        Me.ctxtAgentCategoryName.Name = "ctxtAgentCategoryName"
+        Me.ctxtAgentCategoryName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAgentCategoryName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtAgentCategoryName.Properties.MaxLength = 30
+        Me.ctxtAgentCategoryName.Size = New System.Drawing.Size(227, 22)
+        Me.ctxtAgentCategoryName.StyleController = Me.stccTextController
+        Me.ctxtAgentCategoryName.TabIndex = 18
+        '
+        'lblAgentCategoryCode
+        '
+        Me.lblAgentCategoryCode.Location = New System.Drawing.Point(14, 149)
+        Me.lblAgentCategoryCode.Name = "lblAgentCategoryCode"
+        Me.lblAgentCategoryCode.Size = New System.Drawing.Size(124, 16)
+        Me.lblAgentCategoryCode.StyleController = Me.stccLabelController
+        Me.lblAgentCategoryCode.TabIndex = 5
+        Me.lblAgentCategoryCode.Text = "Agent Category Code"
+        '
+        'leAgentCategoryCode
+        '
+        Me.leAgentCategoryCode.EnterMoveNextControl = True
+        Me.leAgentCategoryCode.Location = New System.Drawing.Point(144, 146)
+        Me.leAgentCategoryCode.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.leAgentCategoryCode.Name = "leAgentCategoryCode"
+        Me.leAgentCategoryCode.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leAgentCategoryCode.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CAGENTCATGCODE", "Code", 150, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CAGENTCATGNAME", "Agent Category Name", 300, DevExpress.Utils.FormatType.None, "c", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default)})
+        Me.leAgentCategoryCode.Properties.DisplayMember = "CAGENTCATGCODE"
+        Me.leAgentCategoryCode.Properties.NullText = " "
+        Me.leAgentCategoryCode.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leAgentCategoryCode.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoFilter
+        Me.leAgentCategoryCode.Size = New System.Drawing.Size(92, 22)
+        Me.leAgentCategoryCode.StyleController = Me.stccTextController
+        Me.leAgentCategoryCode.TabIndex = 17
+        '
+        'ctxtTeamLeaderDSTName
+        '
+        Me.ctxtTeamLeaderDSTName.EnterMoveNextControl = True
+        Me.ctxtTeamLeaderDSTName.Location = New System.Drawing.Point(240, 122)
+        Me.ctxtTeamLeaderDSTName.Name = "ctxtTeamLeaderDSTName"
+        Me.ctxtTeamLeaderDSTName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtTeamLeaderDSTName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtTeamLeaderDSTName.Properties.MaxLength = 30
+        Me.ctxtTeamLeaderDSTName.Size = New System.Drawing.Size(227, 22)
+        Me.ctxtTeamLeaderDSTName.StyleController = Me.stccTextController
+        Me.ctxtTeamLeaderDSTName.TabIndex = 16
+        '
+        'lblTeamLeaderDSTCode
+        '
+        Me.lblTeamLeaderDSTCode.Location = New System.Drawing.Point(14, 125)
+        Me.lblTeamLeaderDSTCode.Name = "lblTeamLeaderDSTCode"
+        Me.lblTeamLeaderDSTCode.Size = New System.Drawing.Size(105, 16)
+        Me.lblTeamLeaderDSTCode.StyleController = Me.stccLabelController
+        Me.lblTeamLeaderDSTCode.TabIndex = 4
+        Me.lblTeamLeaderDSTCode.Text = "Team Leader DST"
+        '
+        'leTeamLeaderDSTCode
+        '
+        Me.leTeamLeaderDSTCode.EnterMoveNextControl = True
+        Me.leTeamLeaderDSTCode.Location = New System.Drawing.Point(144, 122)
+        Me.leTeamLeaderDSTCode.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.leTeamLeaderDSTCode.Name = "leTeamLeaderDSTCode"
+        Me.leTeamLeaderDSTCode.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leTeamLeaderDSTCode.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CTEAMLEADERAGENTCODE", "Code", 150, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CTEAMLEADERAGENTNAME", "TeamLeader DST Name", 300, DevExpress.Utils.FormatType.None, "c", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default)})
+        Me.leTeamLeaderDSTCode.Properties.DisplayMember = "CTEAMLEADERAGENTCODE"
+        Me.leTeamLeaderDSTCode.Properties.NullText = " "
+        Me.leTeamLeaderDSTCode.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leTeamLeaderDSTCode.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoFilter
+        Me.leTeamLeaderDSTCode.Size = New System.Drawing.Size(92, 22)
+        Me.leTeamLeaderDSTCode.StyleController = Me.stccTextController
+        Me.leTeamLeaderDSTCode.TabIndex = 15
+        '
+        'ctxtNORBENOBarnchName
+        '
+        Me.ctxtNORBENOBarnchName.EnterMoveNextControl = True
+        Me.ctxtNORBENOBarnchName.Location = New System.Drawing.Point(240, 98)
+        Me.ctxtNORBENOBarnchName.Name = "ctxtNORBENOBarnchName"
+        Me.ctxtNORBENOBarnchName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtNORBENOBarnchName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtNORBENOBarnchName.Properties.MaxLength = 30
+        Me.ctxtNORBENOBarnchName.Size = New System.Drawing.Size(227, 22)
+        Me.ctxtNORBENOBarnchName.StyleController = Me.stccTextController
+        Me.ctxtNORBENOBarnchName.TabIndex = 14
+        '
+        'lblBranchCode
+        '
+        Me.lblBranchCode.Location = New System.Drawing.Point(14, 101)
+        Me.lblBranchCode.Name = "lblBranchCode"
+        Me.lblBranchCode.Size = New System.Drawing.Size(76, 16)
+        Me.lblBranchCode.StyleController = Me.stccLabelController
+        Me.lblBranchCode.TabIndex = 3
+        Me.lblBranchCode.Text = "Branch Code"
+        '
+        'leBranchCode
+        '
+        Me.leBranchCode.EnterMoveNextControl = True
+        Me.leBranchCode.Location = New System.Drawing.Point(144, 98)
+        Me.leBranchCode.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.leBranchCode.Name = "leBranchCode"
+        Me.leBranchCode.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leBranchCode.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CSBRCODE", "Code", 150, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CSBRNAME", "Branch Name", 300, DevExpress.Utils.FormatType.None, "c", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default)})
+        Me.leBranchCode.Properties.DisplayMember = "CSBRCODE"
+        Me.leBranchCode.Properties.NullText = " "
+        Me.leBranchCode.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leBranchCode.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoFilter
+        Me.leBranchCode.Size = New System.Drawing.Size(92, 22)
+        Me.leBranchCode.StyleController = Me.stccTextController
+        Me.leBranchCode.TabIndex = 13
+        '
+        'ctxtNORBENOCityName
+        '
+        Me.ctxtNORBENOCityName.EnterMoveNextControl = True
+        Me.ctxtNORBENOCityName.Location = New System.Drawing.Point(240, 74)
+        Me.ctxtNORBENOCityName.Name = "ctxtNORBENOCityName"
+        Me.ctxtNORBENOCityName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtNORBENOCityName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtNORBENOCityName.Properties.MaxLength = 30
+        Me.ctxtNORBENOCityName.Size = New System.Drawing.Size(227, 22)
+        Me.ctxtNORBENOCityName.StyleController = Me.stccTextController
+        Me.ctxtNORBENOCityName.TabIndex = 12
+        '
+        'lblCityCode
+        '
+        Me.lblCityCode.Location = New System.Drawing.Point(14, 77)
+        Me.lblCityCode.Name = "lblCityCode"
+        Me.lblCityCode.Size = New System.Drawing.Size(58, 16)
+        Me.lblCityCode.StyleController = Me.stccLabelController
+        Me.lblCityCode.TabIndex = 2
+        Me.lblCityCode.Text = "City Code"
+        '
+        'leCityCode
+        '
+        Me.leCityCode.EnterMoveNextControl = True
+        Me.leCityCode.Location = New System.Drawing.Point(144, 74)
+        Me.leCityCode.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.leCityCode.Name = "leCityCode"
+        Me.leCityCode.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leCityCode.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CCITYCODE", "Code", 150, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CCITYNAME", "City Name", 300, DevExpress.Utils.FormatType.None, "c", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default)})
+        Me.leCityCode.Properties.DisplayMember = "CCITYCODE"
+        Me.leCityCode.Properties.NullText = " "
+        Me.leCityCode.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leCityCode.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoFilter
+        Me.leCityCode.Size = New System.Drawing.Size(92, 22)
+        Me.leCityCode.StyleController = Me.stccTextController
+        Me.leCityCode.TabIndex = 11
+        '
+        'ctxtNORBENORegionName
+        '
+        Me.ctxtNORBENORegionName.EnterMoveNextControl = True
+        Me.ctxtNORBENORegionName.Location = New System.Drawing.Point(240, 50)
+        Me.ctxtNORBENORegionName.Name = "ctxtNORBENORegionName"
+        Me.ctxtNORBENORegionName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtNORBENORegionName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtNORBENORegionName.Properties.MaxLength = 30
+        Me.ctxtNORBENORegionName.Size = New System.Drawing.Size(227, 22)
+        Me.ctxtNORBENORegionName.StyleController = Me.stccTextController
+        Me.ctxtNORBENORegionName.TabIndex = 10
+        '
+        'lblRegionCode
+        '
+        Me.lblRegionCode.Location = New System.Drawing.Point(14, 53)
+        Me.lblRegionCode.Name = "lblRegionCode"
+        Me.lblRegionCode.Size = New System.Drawing.Size(75, 16)
+        Me.lblRegionCode.StyleController = Me.stccLabelController
+        Me.lblRegionCode.TabIndex = 1
+        Me.lblRegionCode.Text = "Region Code"
+        '
+        'leRegionCode
+        '
+        Me.leRegionCode.EnterMoveNextControl = True
+        Me.leRegionCode.Location = New System.Drawing.Point(144, 50)
+        Me.leRegionCode.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.leRegionCode.Name = "leRegionCode"
+        Me.leRegionCode.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leRegionCode.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CREGIONCODE", "Code", 150, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CREGIONNAME", "Region Name", 300, DevExpress.Utils.FormatType.None, "c", True, DevExpress.Utils.HorzAlignment.Default, DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.Default)})
+        Me.leRegionCode.Properties.DisplayMember = "CREGIONCODE"
+        Me.leRegionCode.Properties.NullText = " "
+        Me.leRegionCode.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leRegionCode.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoFilter
+        Me.leRegionCode.Size = New System.Drawing.Size(92, 22)
+        Me.leRegionCode.StyleController = Me.stccTextController
+        Me.leRegionCode.TabIndex = 9
+        '
+        'ctxtAgentName
+        '
+        Me.ctxtAgentName.EnterMoveNextControl = True
+        Me.ctxtAgentName.Location = New System.Drawing.Point(240, 26)
+        Me.ctxtAgentName.Name = "ctxtAgentName"
+        Me.ctxtAgentName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAgentName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtAgentName.Properties.MaxLength = 50
+        Me.ctxtAgentName.Size = New System.Drawing.Size(228, 22)
+        Me.ctxtAgentName.StyleController = Me.stccTextController
+        Me.ctxtAgentName.TabIndex = 8
+        Me.ctxtAgentName.Tag = "First Name"
+        '
+        'lblAgentCode
+        '
+        Me.lblAgentCode.Location = New System.Drawing.Point(14, 29)
+        Me.lblAgentCode.Name = "lblAgentCode"
+        Me.lblAgentCode.Size = New System.Drawing.Size(30, 16)
+        Me.lblAgentCode.StyleController = Me.stccLabelController
+        Me.lblAgentCode.TabIndex = 0
+        Me.lblAgentCode.Text = "Code"
+        '
+        'ctxtAgentCode
+        '
+        Me.ctxtAgentCode.EnterMoveNextControl = True
+        Me.ctxtAgentCode.Location = New System.Drawing.Point(144, 26)
+        Me.ctxtAgentCode.Name = "ctxtAgentCode"
+        Me.ctxtAgentCode.Properties.Appearance.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtAgentCode.Properties.Appearance.Options.UseFont = True
+        Me.ctxtAgentCode.Properties.AppearanceDisabled.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtAgentCode.Properties.AppearanceDisabled.Options.UseFont = True
+        Me.ctxtAgentCode.Properties.AppearanceFocused.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtAgentCode.Properties.AppearanceFocused.Options.UseFont = True
+        Me.ctxtAgentCode.Properties.AppearanceReadOnly.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtAgentCode.Properties.AppearanceReadOnly.Options.UseFont = True
+        Me.ctxtAgentCode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAgentCode.Properties.MaxLength = 10
+        Me.ctxtAgentCode.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ctxtAgentCode.Size = New System.Drawing.Size(92, 22)
+        Me.ctxtAgentCode.StyleController = Me.stccTextController
+        Me.ctxtAgentCode.TabIndex = 7
+        '
+        'frmidbiagentmast
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(483, 551)
+        Me.Controls.Add(Me.grpAgentInformation)
+        Me.Controls.Add(Me.GrpAddressDetails)
+        Me.Controls.Add(Me.GrpBankDetails)
+        Me.Controls.Add(Me.barDockControlLeft)
+        Me.Controls.Add(Me.barDockControlRight)
+        Me.Controls.Add(Me.barDockControlBottom)
+        Me.Controls.Add(Me.barDockControlTop)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.Name = "frmidbiagentmast"
+        Me.Text = "NORBENO Agent Master"
+        CType(Me.stccLabelController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.stccTextController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DxErrorProvider, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DxValidationProvider, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.brMainMenu, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgNORBENOAgentMaster, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GrpAddressDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GrpAddressDetails.ResumeLayout(False)
+        Me.GrpAddressDetails.PerformLayout()
+        CType(Me.leCityMast.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leStateMast.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSendSMS.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtEmailID.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtMobileNumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtContactPerson.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtFaxnumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtPhonenumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtPinCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtCountry.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAddress3.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAddress2.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAddress1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GrpBankDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GrpBankDetails.ResumeLayout(False)
+        Me.GrpBankDetails.PerformLayout()
+        CType(Me.chkEmployee.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtMICRCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtBranchName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAccountNumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtBankName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grpAgentInformation, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpAgentInformation.ResumeLayout(False)
+        Me.grpAgentInformation.PerformLayout()
+        CType(Me.ctxtPANNumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAgentCategoryName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leAgentCategoryCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtTeamLeaderDSTName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leTeamLeaderDSTCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtNORBENOBarnchName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leBranchCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtNORBENOCityName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leCityCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtNORBENORegionName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leRegionCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAgentName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAgentCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmidbidealermast
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents DxErrorProvider As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents DxValidationProvider As DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents imgNORBENODealerMaster As DevExpress.Utils.ImageCollection
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents GrpDealerInformation As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ctxtNORBENORegionName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leRegionCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblRegionCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtPanNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblPANNumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtNORBENOAgentname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leAgentCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblAgentCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtNORBENOTeamLeaderName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leTeamLeaderId As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtNORBENOBranchName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leBranchCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblTeamLeaderCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblBranchCode As DevExpress.XtraEditors.LabelControl
+    Private WithEvents ctxtDealerName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblDealerCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtDealerCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtFranchiseeName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leFranchiseeID As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblFranchiseeID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GrpAddressDetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lblPincode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblCountry As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblState As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblCityname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblAddressDetails As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtPinCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCountry As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAddress3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAddress2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAddress1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GrpBankDetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents chkEmployee As DevExpress.XtraEditors.CheckEdit
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmidbidealermast
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

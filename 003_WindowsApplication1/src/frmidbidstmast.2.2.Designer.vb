@@ -1,0 +1,5 @@
+Partial Class frmidbidstmast
+    Inherits DevExpress.XtraEditors.XtraForm
+
+
+End Class

@@ -1,0 +1,6 @@
+Option Compare Text
+
+Partial Class frmidbiicmsdstmast
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

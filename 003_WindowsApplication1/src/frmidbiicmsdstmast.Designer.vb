@@ -1,0 +1,1112 @@
+Partial Class frmidbiicmsdstmast
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmidbiicmsdstmast))
+        Me.DNFillDisplay = New DevExpress.XtraEditors.DataNavigator
+        Me.GrpMITARIXInformation = New DevExpress.XtraEditors.GroupControl
+        Me.lblPANNumber = New DevExpress.XtraEditors.LabelControl
+        Me.stccLabelController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.ctxtPANNumber = New DevExpress.XtraEditors.TextEdit
+        Me.stccTextController = New DevExpress.XtraEditors.StyleController(Me.components)
+        Me.ctxtAgentCategoryName = New DevExpress.XtraEditors.TextEdit
+        Me.lblAgentCategoryCode = New DevExpress.XtraEditors.LabelControl
+        Me.leAgentCategoryCode = New DevExpress.XtraEditors.LookUpEdit
+        Me.ctxtTeamLeaderDSTName = New DevExpress.XtraEditors.TextEdit
+        Me.lblTeamLeaderDSTCode = New DevExpress.XtraEditors.LabelControl
+        Me.leTeamLeaderDSTCode = New DevExpress.XtraEditors.LookUpEdit
+        Me.ctxtNORBENOBarnchName = New DevExpress.XtraEditors.TextEdit
+        Me.lblBranchCode = New DevExpress.XtraEditors.LabelControl
+        Me.leBranchCode = New DevExpress.XtraEditors.LookUpEdit
+        Me.ctxtNORBENOCityName = New DevExpress.XtraEditors.TextEdit
+        Me.lblCityCode = New DevExpress.XtraEditors.LabelControl
+        Me.leCityCode = New DevExpress.XtraEditors.LookUpEdit
+        Me.ctxtNORBENORegionName = New DevExpress.XtraEditors.TextEdit
+        Me.lblRegionCode = New DevExpress.XtraEditors.LabelControl
+        Me.leRegionCode = New DevExpress.XtraEditors.LookUpEdit
+        Me.ctxtICMSDSTName = New DevExpress.XtraEditors.TextEdit
+        Me.lblFranchiseeCode = New DevExpress.XtraEditors.LabelControl
+        Me.ctxtICMSDSTCode = New DevExpress.XtraEditors.TextEdit
+        Me.DxErrorProvider = New DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider(Me.components)
+        Me.DxValidationProvider = New DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider(Me.components)
+        Me.imgIDBIICMSTmast = New DevExpress.Utils.ImageCollection(Me.components)
+        Me.brMainMenu = New DevExpress.XtraBars.BarManager(Me.components)
+        Me.Bar1 = New DevExpress.XtraBars.Bar
+        Me.barDockControlTop = New DevExpress.XtraBars.BarDockControl
+        Me.barDockControlBottom = New DevExpress.XtraBars.BarDockControl
+        Me.barDockControlLeft = New DevExpress.XtraBars.BarDockControl
+        Me.barDockControlRight = New DevExpress.XtraBars.BarDockControl
+        Me.ToolTipController = New DevExpress.Utils.ToolTipController(Me.components)
+        Me.GrpBankDetails = New DevExpress.XtraEditors.GroupControl
+        Me.chkEmployee = New DevExpress.XtraEditors.CheckEdit
+        Me.ctxtMICRCode = New DevExpress.XtraEditors.TextEdit
+        Me.lblMICRCode = New DevExpress.XtraEditors.LabelControl
+        Me.lblBranchName = New DevExpress.XtraEditors.LabelControl
+        Me.ctxtBranchName = New DevExpress.XtraEditors.TextEdit
+        Me.lblAccountNumber = New DevExpress.XtraEditors.LabelControl
+        Me.lblBankName = New DevExpress.XtraEditors.LabelControl
+        Me.ctxtAccountNumber = New DevExpress.XtraEditors.TextEdit
+        Me.ctxtBankName = New DevExpress.XtraEditors.TextEdit
+        Me.GrpAddressDetails = New DevExpress.XtraEditors.GroupControl
+        Me.leStateMast = New DevExpress.XtraEditors.LookUpEdit
+        Me.leCityMast = New DevExpress.XtraEditors.LookUpEdit
+        Me.chkSendSMS = New DevExpress.XtraEditors.CheckEdit
+        Me.lblEmailId = New DevExpress.XtraEditors.LabelControl
+        Me.ctxtEmailID = New DevExpress.XtraEditors.TextEdit
+        Me.lblMobileNumber = New DevExpress.XtraEditors.LabelControl
+        Me.ctxtMobileNumber = New DevExpress.XtraEditors.TextEdit
+        Me.lblFaxNumber = New DevExpress.XtraEditors.LabelControl
+        Me.lblContactPerson = New DevExpress.XtraEditors.LabelControl
+        Me.lblPhonenumber = New DevExpress.XtraEditors.LabelControl
+        Me.ctxtContactPerson = New DevExpress.XtraEditors.TextEdit
+        Me.ctxtFaxnumber = New DevExpress.XtraEditors.TextEdit
+        Me.ctxtPhonenumber = New DevExpress.XtraEditors.TextEdit
+        Me.lblPincode = New DevExpress.XtraEditors.LabelControl
+        Me.lblCountry = New DevExpress.XtraEditors.LabelControl
+        Me.lblState = New DevExpress.XtraEditors.LabelControl
+        Me.lblCityname = New DevExpress.XtraEditors.LabelControl
+        Me.lblAddressDetails = New DevExpress.XtraEditors.LabelControl
+        Me.ctxtPinCode = New DevExpress.XtraEditors.TextEdit
+        Me.ctxtCountry = New DevExpress.XtraEditors.TextEdit
+        Me.ctxtAddress3 = New DevExpress.XtraEditors.TextEdit
+        Me.ctxtAddress2 = New DevExpress.XtraEditors.TextEdit
+        Me.ctxtAddress1 = New DevExpress.XtraEditors.TextEdit
+        CType(Me.GrpMITARIXInformation, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GrpMITARIXInformation.SuspendLayout()
+        CType(Me.stccLabelController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtPANNumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.stccTextController, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAgentCategoryName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leAgentCategoryCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtTeamLeaderDSTName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leTeamLeaderDSTCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtNORBENOBarnchName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leBranchCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtNORBENOCityName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leCityCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtNORBENORegionName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leRegionCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtICMSDSTName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtICMSDSTCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DxErrorProvider, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DxValidationProvider, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.imgIDBIICMSTmast, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.brMainMenu, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GrpBankDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GrpBankDetails.SuspendLayout()
+        CType(Me.chkEmployee.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtMICRCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtBranchName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAccountNumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtBankName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GrpAddressDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GrpAddressDetails.SuspendLayout()
+        CType(Me.leStateMast.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.leCityMast.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSendSMS.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtEmailID.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtMobileNumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtContactPerson.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtFaxnumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtPhonenumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtPinCode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtCountry.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAddress3.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAddress2.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctxtAddress1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'DNFillDisplay
+        '
+        Me.DNFillDisplay.Appearance.BackColor = System.Drawing.Color.White
+        Me.DNFillDisplay.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DNFillDisplay.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.DNFillDisplay.Appearance.Options.UseBackColor = True
+        Me.DNFillDisplay.Appearance.Options.UseFont = True
+        Me.DNFillDisplay.Appearance.Options.UseForeColor = True
+        Me.DNFillDisplay.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.DNFillDisplay.Buttons.Append.Visible = False
+        Me.DNFillDisplay.Buttons.CancelEdit.Visible = False
+        Me.DNFillDisplay.Buttons.EndEdit.Visible = False
+        Me.DNFillDisplay.Buttons.NextPage.Visible = False
+        Me.DNFillDisplay.Buttons.PrevPage.Visible = False
+        Me.DNFillDisplay.Buttons.Remove.Visible = False
+        Me.DNFillDisplay.Location = New System.Drawing.Point(335, -1)
+        Me.DNFillDisplay.Margin = New System.Windows.Forms.Padding(4)
+        Me.DNFillDisplay.Name = "DNFillDisplay"
+        Me.DNFillDisplay.Size = New System.Drawing.Size(211, 25)
+        Me.DNFillDisplay.TabIndex = 231
+        Me.DNFillDisplay.TextLocation = DevExpress.XtraEditors.NavigatorButtonsTextLocation.Center
+        Me.DNFillDisplay.TextStringFormat = "Data Navigator {0} of {1}"
+        '
+        'GrpMITARIXInformation
+        '
+        Me.GrpMITARIXInformation.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GrpMITARIXInformation.Appearance.Options.UseFont = True
+        Me.GrpMITARIXInformation.AppearanceCaption.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GrpMITARIXInformation.AppearanceCaption.Options.UseFont = True
+        Me.GrpMITARIXInformation.Controls.Add(Me.lblPANNumber)
+        Me.GrpMITARIXInformation.Controls.Add(Me.ctxtPANNumber)
+        Me.GrpMITARIXInformation.Controls.Add(Me.ctxtAgentCategoryName)
+        Me.GrpMITARIXInformation.Controls.Add(Me.lblAgentCategoryCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.DNFillDisplay)
+        Me.GrpMITARIXInformation.Controls.Add(Me.leAgentCategoryCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.ctxtTeamLeaderDSTName)
+        Me.GrpMITARIXInformation.Controls.Add(Me.lblTeamLeaderDSTCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.leTeamLeaderDSTCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.ctxtNORBENOBarnchName)
+        Me.GrpMITARIXInformation.Controls.Add(Me.lblBranchCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.leBranchCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.ctxtNORBENOCityName)
+        Me.GrpMITARIXInformation.Controls.Add(Me.lblCityCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.leCityCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.ctxtNORBENORegionName)
+        Me.GrpMITARIXInformation.Controls.Add(Me.lblRegionCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.leRegionCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.ctxtICMSDSTName)
+        Me.GrpMITARIXInformation.Controls.Add(Me.lblFranchiseeCode)
+        Me.GrpMITARIXInformation.Controls.Add(Me.ctxtICMSDSTCode)
+        Me.GrpMITARIXInformation.Location = New System.Drawing.Point(4, 32)
+        Me.GrpMITARIXInformation.Margin = New System.Windows.Forms.Padding(4)
+        Me.GrpMITARIXInformation.Name = "GrpMITARIXInformation"
+        Me.GrpMITARIXInformation.Size = New System.Drawing.Size(549, 207)
+        Me.GrpMITARIXInformation.TabIndex = 0
+        Me.GrpMITARIXInformation.Text = "NORBENO ICMS DST Information"
+        '
+        'lblPANNumber
+        '
+        Me.lblPANNumber.Location = New System.Drawing.Point(12, 179)
+        Me.lblPANNumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblPANNumber.Name = "lblPANNumber"
+        Me.lblPANNumber.Size = New System.Drawing.Size(84, 18)
+        Me.lblPANNumber.StyleController = Me.stccLabelController
+        Me.lblPANNumber.TabIndex = 6
+        Me.lblPANNumber.Text = "PAN Number"
+        '
+        'stccLabelController
+        '
+        Me.stccLabelController.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.Appearance.Options.UseFont = True
+        Me.stccLabelController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.stccLabelController.AppearanceDisabled.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
+        Me.stccLabelController.AppearanceDisabled.Options.UseBackColor = True
+        Me.stccLabelController.AppearanceDisabled.Options.UseFont = True
+        Me.stccLabelController.AppearanceDisabled.Options.UseForeColor = True
+        Me.stccLabelController.AppearanceDropDown.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceDropDown.Options.UseFont = True
+        Me.stccLabelController.AppearanceDropDownHeader.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.stccLabelController.AppearanceFocused.BackColor = System.Drawing.SystemColors.Info
+        Me.stccLabelController.AppearanceFocused.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceFocused.Options.UseBackColor = True
+        Me.stccLabelController.AppearanceFocused.Options.UseFont = True
+        Me.stccLabelController.AppearanceReadOnly.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccLabelController.AppearanceReadOnly.Options.UseFont = True
+        '
+        'ctxtPANNumber
+        '
+        Me.ctxtPANNumber.EnterMoveNextControl = True
+        Me.ctxtPANNumber.Location = New System.Drawing.Point(155, 179)
+        Me.ctxtPANNumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtPANNumber.Name = "ctxtPANNumber"
+        Me.ctxtPANNumber.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtPANNumber.Properties.Appearance.Options.UseFont = True
+        Me.ctxtPANNumber.Properties.AppearanceDisabled.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtPANNumber.Properties.AppearanceDisabled.Options.UseFont = True
+        Me.ctxtPANNumber.Properties.AppearanceFocused.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtPANNumber.Properties.AppearanceFocused.Options.UseFont = True
+        Me.ctxtPANNumber.Properties.AppearanceReadOnly.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtPANNumber.Properties.AppearanceReadOnly.Options.UseFont = True
+        Me.ctxtPANNumber.Properties.AutoHeight = False
+        Me.ctxtPANNumber.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtPANNumber.Properties.MaxLength = 10
+        Me.ctxtPANNumber.Size = New System.Drawing.Size(116, 23)
+        Me.ctxtPANNumber.StyleController = Me.stccTextController
+        Me.ctxtPANNumber.TabIndex = 19
+        '
+        'stccTextController
+        '
+        Me.stccTextController.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.stccTextController.Appearance.Options.UseFont = True
+        Me.stccTextController.Appearance.Options.UseForeColor = True
+        Me.stccTextController.AppearanceDisabled.BackColor = System.Drawing.Color.White
+        Me.stccTextController.AppearanceDisabled.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceDisabled.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceDisabled.Options.UseBackColor = True
+        Me.stccTextController.AppearanceDisabled.Options.UseFont = True
+        Me.stccTextController.AppearanceDisabled.Options.UseForeColor = True
+        Me.stccTextController.AppearanceDropDown.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceDropDown.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceDropDown.Options.UseFont = True
+        Me.stccTextController.AppearanceDropDown.Options.UseForeColor = True
+        Me.stccTextController.AppearanceDropDownHeader.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceDropDownHeader.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceDropDownHeader.Options.UseFont = True
+        Me.stccTextController.AppearanceDropDownHeader.Options.UseForeColor = True
+        Me.stccTextController.AppearanceFocused.BackColor = System.Drawing.SystemColors.Info
+        Me.stccTextController.AppearanceFocused.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceFocused.ForeColor = System.Drawing.Color.Black
+        Me.stccTextController.AppearanceFocused.Options.UseBackColor = True
+        Me.stccTextController.AppearanceFocused.Options.UseFont = True
+        Me.stccTextController.AppearanceFocused.Options.UseForeColor = True
+        Me.stccTextController.AppearanceReadOnly.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.stccTextController.AppearanceReadOnly.ForeColor = System.Drawing.Color.Blue
+        Me.stccTextController.AppearanceReadOnly.Options.UseFont = True
+        Me.stccTextController.AppearanceReadOnly.Options.UseForeColor = True
+        '
+        'ctxtAgentCategoryName
+        '
+        Me.ctxtAgentCategoryName.EnterMoveNextControl = True
+        Me.ctxtAgentCategoryName.Location = New System.Drawing.Point(276, 154)
+        Me.ctxtAgentCategoryName.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtAgentCategoryName.Name = "ctxtAgentCategoryName"
+        Me.ctxtAgentCategoryName.Properties.AutoHeight = False
+        Me.ctxtAgentCategoryName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAgentCategoryName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtAgentCategoryName.Properties.MaxLength = 30
+        Me.ctxtAgentCategoryName.Size = New System.Drawing.Size(219, 23)
+        Me.ctxtAgentCategoryName.StyleController = Me.stccTextController
+        Me.ctxtAgentCategoryName.TabIndex = 18
+        '
+        'lblAgentCategoryCode
+        '
+        Me.lblAgentCategoryCode.Location = New System.Drawing.Point(12, 153)
+        Me.lblAgentCategoryCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblAgentCategoryCode.Name = "lblAgentCategoryCode"
+        Me.lblAgentCategoryCode.Size = New System.Drawing.Size(136, 18)
+        Me.lblAgentCategoryCode.StyleController = Me.stccLabelController
+        Me.lblAgentCategoryCode.TabIndex = 5
+        Me.lblAgentCategoryCode.Text = "Agent Category Code"
+        '
+        'leAgentCategoryCode
+        '
+        Me.leAgentCategoryCode.EnterMoveNextControl = True
+        Me.leAgentCategoryCode.Location = New System.Drawing.Point(155, 154)
+        Me.leAgentCategoryCode.Name = "leAgentCategoryCode"
+        Me.leAgentCategoryCode.Properties.AutoHeight = False
+        Me.leAgentCategoryCode.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leAgentCategoryCode.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("agent_category_code", 150, "Code"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("agent_category_name", "Name", 300, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default])})
+        Me.leAgentCategoryCode.Properties.DisplayMember = "agent_category_code"
+        Me.leAgentCategoryCode.Properties.NullText = ""
+        Me.leAgentCategoryCode.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leAgentCategoryCode.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
+        Me.leAgentCategoryCode.Size = New System.Drawing.Size(116, 23)
+        Me.leAgentCategoryCode.StyleController = Me.stccTextController
+        Me.leAgentCategoryCode.TabIndex = 17
+        '
+        'ctxtTeamLeaderDSTName
+        '
+        Me.ctxtTeamLeaderDSTName.EnterMoveNextControl = True
+        Me.ctxtTeamLeaderDSTName.Location = New System.Drawing.Point(276, 129)
+        Me.ctxtTeamLeaderDSTName.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtTeamLeaderDSTName.Name = "ctxtTeamLeaderDSTName"
+        Me.ctxtTeamLeaderDSTName.Properties.AutoHeight = False
+        Me.ctxtTeamLeaderDSTName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtTeamLeaderDSTName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtTeamLeaderDSTName.Properties.MaxLength = 30
+        Me.ctxtTeamLeaderDSTName.Size = New System.Drawing.Size(219, 23)
+        Me.ctxtTeamLeaderDSTName.StyleController = Me.stccTextController
+        Me.ctxtTeamLeaderDSTName.TabIndex = 16
+        '
+        'lblTeamLeaderDSTCode
+        '
+        Me.lblTeamLeaderDSTCode.Location = New System.Drawing.Point(12, 128)
+        Me.lblTeamLeaderDSTCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblTeamLeaderDSTCode.Name = "lblTeamLeaderDSTCode"
+        Me.lblTeamLeaderDSTCode.Size = New System.Drawing.Size(119, 18)
+        Me.lblTeamLeaderDSTCode.StyleController = Me.stccLabelController
+        Me.lblTeamLeaderDSTCode.TabIndex = 4
+        Me.lblTeamLeaderDSTCode.Text = "Team Leader DST Code"
+        '
+        'leTeamLeaderDSTCode
+        '
+        Me.leTeamLeaderDSTCode.EnterMoveNextControl = True
+        Me.leTeamLeaderDSTCode.Location = New System.Drawing.Point(155, 129)
+        Me.leTeamLeaderDSTCode.Name = "leTeamLeaderDSTCode"
+        Me.leTeamLeaderDSTCode.Properties.AutoHeight = False
+        Me.leTeamLeaderDSTCode.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leTeamLeaderDSTCode.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("team_leader_code", 150, "Code"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("team_leader_name", "Name", 300, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default])})
+        Me.leTeamLeaderDSTCode.Properties.DisplayMember = "team_leader_code"
+        Me.leTeamLeaderDSTCode.Properties.NullText = ""
+        Me.leTeamLeaderDSTCode.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leTeamLeaderDSTCode.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
+        Me.leTeamLeaderDSTCode.Size = New System.Drawing.Size(116, 23)
+        Me.leTeamLeaderDSTCode.StyleController = Me.stccTextController
+        Me.leTeamLeaderDSTCode.TabIndex = 15
+        '
+        'ctxtNORBENOBarnchName
+        '
+        Me.ctxtNORBENOBarnchName.EnterMoveNextControl = True
+        Me.ctxtNORBENOBarnchName.Location = New System.Drawing.Point(276, 104)
+        Me.ctxtNORBENOBarnchName.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtNORBENOBarnchName.Name = "ctxtNORBENOBarnchName"
+        Me.ctxtNORBENOBarnchName.Properties.AutoHeight = False
+        Me.ctxtNORBENOBarnchName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtNORBENOBarnchName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtNORBENOBarnchName.Properties.MaxLength = 30
+        Me.ctxtNORBENOBarnchName.Size = New System.Drawing.Size(219, 23)
+        Me.ctxtNORBENOBarnchName.StyleController = Me.stccTextController
+        Me.ctxtNORBENOBarnchName.TabIndex = 14
+        '
+        'lblBranchCode
+        '
+        Me.lblBranchCode.Location = New System.Drawing.Point(12, 104)
+        Me.lblBranchCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblBranchCode.Name = "lblBranchCode"
+        Me.lblBranchCode.Size = New System.Drawing.Size(84, 18)
+        Me.lblBranchCode.StyleController = Me.stccLabelController
+        Me.lblBranchCode.TabIndex = 3
+        Me.lblBranchCode.Text = "Branch Code"
+        '
+        'leBranchCode
+        '
+        Me.leBranchCode.EnterMoveNextControl = True
+        Me.leBranchCode.Location = New System.Drawing.Point(155, 104)
+        Me.leBranchCode.Name = "leBranchCode"
+        Me.leBranchCode.Properties.AutoHeight = False
+        Me.leBranchCode.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leBranchCode.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("branch_code", 150, "Code"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("branch_name", "Name", 300, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default])})
+        Me.leBranchCode.Properties.DisplayMember = "branch_code"
+        Me.leBranchCode.Properties.NullText = ""
+        Me.leBranchCode.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leBranchCode.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
+        Me.leBranchCode.Size = New System.Drawing.Size(116, 23)
+        Me.leBranchCode.StyleController = Me.stccTextController
+        Me.leBranchCode.TabIndex = 13
+        '
+        'ctxtNORBENOCityName
+        '
+        Me.ctxtNORBENOCityName.EnterMoveNextControl = True
+        Me.ctxtNORBENOCityName.Location = New System.Drawing.Point(276, 79)
+        Me.ctxtNORBENOCityName.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtNORBENOCityName.Name = "ctxtNORBENOCityName"
+        Me.ctxtNORBENOCityName.Properties.AutoHeight = False
+        Me.ctxtNORBENOCityName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtNORBENOCityName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtNORBENOCityName.Properties.MaxLength = 30
+        Me.ctxtNORBENOCityName.Size = New System.Drawing.Size(219, 23)
+        Me.ctxtNORBENOCityName.StyleController = Me.stccTextController
+        Me.ctxtNORBENOCityName.TabIndex = 12
+        '
+        'lblCityCode
+        '
+        Me.lblCityCode.Location = New System.Drawing.Point(12, 79)
+        Me.lblCityCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblCityCode.Name = "lblCityCode"
+        Me.lblCityCode.Size = New System.Drawing.Size(63, 18)
+        Me.lblCityCode.StyleController = Me.stccLabelController
+        Me.lblCityCode.TabIndex = 2
+        Me.lblCityCode.Text = "City Code"
+        '
+        'leCityCode
+        '
+        Me.leCityCode.EnterMoveNextControl = True
+        Me.leCityCode.Location = New System.Drawing.Point(155, 79)
+        Me.leCityCode.Name = "leCityCode"
+        Me.leCityCode.Properties.AutoHeight = False
+        Me.leCityCode.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leCityCode.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("city_code", 150, "Code"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("city_name", "Name", 300, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default])})
+        Me.leCityCode.Properties.DisplayMember = "city_code"
+        Me.leCityCode.Properties.NullText = ""
+        Me.leCityCode.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leCityCode.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
+        Me.leCityCode.Size = New System.Drawing.Size(116, 23)
+        Me.leCityCode.StyleController = Me.stccTextController
+        Me.leCityCode.TabIndex = 11
+        '
+        'ctxtNORBENORegionName
+        '
+        Me.ctxtNORBENORegionName.EnterMoveNextControl = True
+        Me.ctxtNORBENORegionName.Location = New System.Drawing.Point(276, 54)
+        Me.ctxtNORBENORegionName.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtNORBENORegionName.Name = "ctxtNORBENORegionName"
+        Me.ctxtNORBENORegionName.Properties.AutoHeight = False
+        Me.ctxtNORBENORegionName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtNORBENORegionName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtNORBENORegionName.Properties.MaxLength = 30
+        Me.ctxtNORBENORegionName.Size = New System.Drawing.Size(219, 23)
+        Me.ctxtNORBENORegionName.StyleController = Me.stccTextController
+        Me.ctxtNORBENORegionName.TabIndex = 10
+        '
+        'lblRegionCode
+        '
+        Me.lblRegionCode.Location = New System.Drawing.Point(12, 54)
+        Me.lblRegionCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblRegionCode.Name = "lblRegionCode"
+        Me.lblRegionCode.Size = New System.Drawing.Size(81, 18)
+        Me.lblRegionCode.StyleController = Me.stccLabelController
+        Me.lblRegionCode.TabIndex = 1
+        Me.lblRegionCode.Text = "Region Code"
+        '
+        'leRegionCode
+        '
+        Me.leRegionCode.EnterMoveNextControl = True
+        Me.leRegionCode.Location = New System.Drawing.Point(155, 54)
+        Me.leRegionCode.Name = "leRegionCode"
+        Me.leRegionCode.Properties.AutoHeight = False
+        Me.leRegionCode.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leRegionCode.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("region_code", 150, "Code"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("region_name", "Name", 300, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default])})
+        Me.leRegionCode.Properties.DisplayMember = "region_code"
+        Me.leRegionCode.Properties.NullText = ""
+        Me.leRegionCode.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leRegionCode.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
+        Me.leRegionCode.Size = New System.Drawing.Size(116, 23)
+        Me.leRegionCode.StyleController = Me.stccTextController
+        Me.leRegionCode.TabIndex = 9
+        '
+        'ctxtICMSDSTName
+        '
+        Me.ctxtICMSDSTName.EnterMoveNextControl = True
+        Me.ctxtICMSDSTName.Location = New System.Drawing.Point(276, 29)
+        Me.ctxtICMSDSTName.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtICMSDSTName.Name = "ctxtICMSDSTName"
+        Me.ctxtICMSDSTName.Properties.AutoHeight = False
+        Me.ctxtICMSDSTName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtICMSDSTName.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtICMSDSTName.Properties.MaxLength = 50
+        Me.ctxtICMSDSTName.Size = New System.Drawing.Size(267, 23)
+        Me.ctxtICMSDSTName.StyleController = Me.stccTextController
+        Me.ctxtICMSDSTName.TabIndex = 8
+        Me.ctxtICMSDSTName.Tag = "Franchise Name (Tamil) &&"
+        '
+        'lblFranchiseeCode
+        '
+        Me.lblFranchiseeCode.Location = New System.Drawing.Point(12, 29)
+        Me.lblFranchiseeCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblFranchiseeCode.Name = "lblFranchiseeCode"
+        Me.lblFranchiseeCode.Size = New System.Drawing.Size(32, 18)
+        Me.lblFranchiseeCode.StyleController = Me.stccLabelController
+        Me.lblFranchiseeCode.TabIndex = 0
+        Me.lblFranchiseeCode.Text = "Code"
+        '
+        'ctxtICMSDSTCode
+        '
+        Me.ctxtICMSDSTCode.EnterMoveNextControl = True
+        Me.ctxtICMSDSTCode.Location = New System.Drawing.Point(155, 29)
+        Me.ctxtICMSDSTCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtICMSDSTCode.Name = "ctxtICMSDSTCode"
+        Me.ctxtICMSDSTCode.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtICMSDSTCode.Properties.Appearance.Options.UseFont = True
+        Me.ctxtICMSDSTCode.Properties.AppearanceDisabled.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtICMSDSTCode.Properties.AppearanceDisabled.Options.UseFont = True
+        Me.ctxtICMSDSTCode.Properties.AppearanceFocused.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtICMSDSTCode.Properties.AppearanceFocused.Options.UseFont = True
+        Me.ctxtICMSDSTCode.Properties.AppearanceReadOnly.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctxtICMSDSTCode.Properties.AppearanceReadOnly.Options.UseFont = True
+        Me.ctxtICMSDSTCode.Properties.AutoHeight = False
+        Me.ctxtICMSDSTCode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtICMSDSTCode.Properties.MaxLength = 10
+        Me.ctxtICMSDSTCode.Size = New System.Drawing.Size(116, 23)
+        Me.ctxtICMSDSTCode.StyleController = Me.stccTextController
+        Me.ctxtICMSDSTCode.TabIndex = 7
+        '
+        'DxErrorProvider
+        '
+        Me.DxErrorProvider.ContainerControl = Me
+        '
+        'DxValidationProvider
+        '
+        Me.DxValidationProvider.ValidationMode = DevExpress.XtraEditors.DXErrorProvider.ValidationMode.Manual
+        '
+        'imgIDBIICMSTmast
+        '
+        Me.imgIDBIICMSTmast.ImageStream = CType(resources.GetObject("imgIDBIICMSTmast.ImageStream"), DevExpress.Utils.ImageCollectionStreamer)
+        Me.imgIDBIICMSTmast.Images.SetKeyName(0, "Save.png")
+        Me.imgIDBIICMSTmast.Images.SetKeyName(1, "Open.png")
+        Me.imgIDBIICMSTmast.Images.SetKeyName(2, "Delete.png")
+        Me.imgIDBIICMSTmast.Images.SetKeyName(3, "Edit.png")
+        Me.imgIDBIICMSTmast.Images.SetKeyName(4, "Close.png")
+        Me.imgIDBIICMSTmast.Images.SetKeyName(5, "Print.png")
+        Me.imgIDBIICMSTmast.Images.SetKeyName(6, "Find.png")
+        Me.imgIDBIICMSTmast.Images.SetKeyName(7, "Refresh.png")
+        Me.imgIDBIICMSTmast.Images.SetKeyName(8, "Cancel.png")
+        Me.imgIDBIICMSTmast.Images.SetKeyName(9, "Cancel1.png")
+        Me.imgIDBIICMSTmast.Images.SetKeyName(10, "Undo.png")
+        '
+        'brMainMenu
+        '
+        Me.brMainMenu.AllowCustomization = False
+        Me.brMainMenu.AllowQuickCustomization = False
+        Me.brMainMenu.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.Bar1})
+        Me.brMainMenu.DockControls.Add(Me.barDockControlTop)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlBottom)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlLeft)
+        Me.brMainMenu.DockControls.Add(Me.barDockControlRight)
+        Me.brMainMenu.Form = Me
+        Me.brMainMenu.HideBarsWhenMerging = False
+        Me.brMainMenu.Images = Me.imgIDBIICMSTmast
+        Me.brMainMenu.MaxItemId = 0
+        Me.brMainMenu.ToolTipController = Me.ToolTipController
+        '
+        'Bar1
+        '
+        Me.Bar1.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Bar1.Appearance.Options.UseFont = True
+        Me.Bar1.BarName = "Custom 2"
+        Me.Bar1.DockCol = 0
+        Me.Bar1.DockRow = 0
+        Me.Bar1.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
+        Me.Bar1.OptionsBar.AllowQuickCustomization = False
+        Me.Bar1.OptionsBar.DisableClose = True
+        Me.Bar1.OptionsBar.DisableCustomization = True
+        Me.Bar1.OptionsBar.DrawDragBorder = False
+        Me.Bar1.OptionsBar.RotateWhenVertical = False
+        Me.Bar1.OptionsBar.UseWholeRow = True
+        Me.Bar1.Text = "Custom 2"
+        '
+        'barDockControlTop
+        '
+        Me.barDockControlTop.CausesValidation = False
+        Me.barDockControlTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barDockControlTop.Location = New System.Drawing.Point(0, 0)
+        Me.barDockControlTop.Size = New System.Drawing.Size(556, 29)
+        '
+        'barDockControlBottom
+        '
+        Me.barDockControlBottom.CausesValidation = False
+        Me.barDockControlBottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barDockControlBottom.Location = New System.Drawing.Point(0, 575)
+        Me.barDockControlBottom.Size = New System.Drawing.Size(556, 0)
+        '
+        'barDockControlLeft
+        '
+        Me.barDockControlLeft.CausesValidation = False
+        Me.barDockControlLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me.barDockControlLeft.Location = New System.Drawing.Point(0, 29)
+        Me.barDockControlLeft.Size = New System.Drawing.Size(0, 546)
+        '
+        'barDockControlRight
+        '
+        Me.barDockControlRight.CausesValidation = False
+        Me.barDockControlRight.Dock = System.Windows.Forms.DockStyle.Right
+        Me.barDockControlRight.Location = New System.Drawing.Point(556, 29)
+        Me.barDockControlRight.Size = New System.Drawing.Size(0, 546)
+        '
+        'ToolTipController
+        '
+        Me.ToolTipController.ToolTipLocation = DevExpress.Utils.ToolTipLocation.TopRight
+        Me.ToolTipController.ToolTipType = DevExpress.Utils.ToolTipType.SuperTip
+        '
+        'GrpBankDetails
+        '
+        Me.GrpBankDetails.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GrpBankDetails.Appearance.Options.UseFont = True
+        Me.GrpBankDetails.AppearanceCaption.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GrpBankDetails.AppearanceCaption.Options.UseFont = True
+        Me.GrpBankDetails.Controls.Add(Me.chkEmployee)
+        Me.GrpBankDetails.Controls.Add(Me.ctxtMICRCode)
+        Me.GrpBankDetails.Controls.Add(Me.lblMICRCode)
+        Me.GrpBankDetails.Controls.Add(Me.lblBranchName)
+        Me.GrpBankDetails.Controls.Add(Me.ctxtBranchName)
+        Me.GrpBankDetails.Controls.Add(Me.lblAccountNumber)
+        Me.GrpBankDetails.Controls.Add(Me.lblBankName)
+        Me.GrpBankDetails.Controls.Add(Me.ctxtAccountNumber)
+        Me.GrpBankDetails.Controls.Add(Me.ctxtBankName)
+        Me.GrpBankDetails.Location = New System.Drawing.Point(4, 487)
+        Me.GrpBankDetails.Margin = New System.Windows.Forms.Padding(4)
+        Me.GrpBankDetails.Name = "GrpBankDetails"
+        Me.GrpBankDetails.Size = New System.Drawing.Size(549, 84)
+        Me.GrpBankDetails.TabIndex = 2
+        Me.GrpBankDetails.Text = "Bank Details"
+        '
+        'chkEmployee
+        '
+        Me.chkEmployee.Location = New System.Drawing.Point(455, 56)
+        Me.chkEmployee.Name = "chkEmployee"
+        Me.chkEmployee.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.chkEmployee.Properties.Appearance.Options.UseBackColor = True
+        Me.chkEmployee.Properties.Caption = "Employee"
+        Me.chkEmployee.Properties.GlyphAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.chkEmployee.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.chkEmployee.Size = New System.Drawing.Size(90, 23)
+        Me.chkEmployee.StyleController = Me.stccTextController
+        Me.chkEmployee.TabIndex = 8
+        '
+        'ctxtMICRCode
+        '
+        Me.ctxtMICRCode.EnterMoveNextControl = True
+        Me.ctxtMICRCode.Location = New System.Drawing.Point(343, 57)
+        Me.ctxtMICRCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtMICRCode.Name = "ctxtMICRCode"
+        Me.ctxtMICRCode.Properties.AutoHeight = False
+        Me.ctxtMICRCode.Properties.MaxLength = 30
+        Me.ctxtMICRCode.Size = New System.Drawing.Size(109, 23)
+        Me.ctxtMICRCode.StyleController = Me.stccTextController
+        Me.ctxtMICRCode.TabIndex = 7
+        '
+        'lblMICRCode
+        '
+        Me.lblMICRCode.Location = New System.Drawing.Point(301, 59)
+        Me.lblMICRCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblMICRCode.Name = "lblMICRCode"
+        Me.lblMICRCode.Size = New System.Drawing.Size(36, 18)
+        Me.lblMICRCode.StyleController = Me.stccLabelController
+        Me.lblMICRCode.TabIndex = 3
+        Me.lblMICRCode.Text = "MICR"
+        '
+        'lblBranchName
+        '
+        Me.lblBranchName.Location = New System.Drawing.Point(12, 58)
+        Me.lblBranchName.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblBranchName.Name = "lblBranchName"
+        Me.lblBranchName.Size = New System.Drawing.Size(91, 18)
+        Me.lblBranchName.StyleController = Me.stccLabelController
+        Me.lblBranchName.TabIndex = 2
+        Me.lblBranchName.Text = "Branch Name"
+        '
+        'ctxtBranchName
+        '
+        Me.ctxtBranchName.EnterMoveNextControl = True
+        Me.ctxtBranchName.Location = New System.Drawing.Point(118, 57)
+        Me.ctxtBranchName.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtBranchName.Name = "ctxtBranchName"
+        Me.ctxtBranchName.Properties.AutoHeight = False
+        Me.ctxtBranchName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtBranchName.Properties.MaxLength = 20
+        Me.ctxtBranchName.Size = New System.Drawing.Size(179, 23)
+        Me.ctxtBranchName.StyleController = Me.stccTextController
+        Me.ctxtBranchName.TabIndex = 6
+        '
+        'lblAccountNumber
+        '
+        Me.lblAccountNumber.Location = New System.Drawing.Point(357, 30)
+        Me.lblAccountNumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblAccountNumber.Name = "lblAccountNumber"
+        Me.lblAccountNumber.Size = New System.Drawing.Size(81, 18)
+        Me.lblAccountNumber.StyleController = Me.stccLabelController
+        Me.lblAccountNumber.TabIndex = 1
+        Me.lblAccountNumber.Text = "Acc Number"
+        '
+        'lblBankName
+        '
+        Me.lblBankName.Location = New System.Drawing.Point(12, 32)
+        Me.lblBankName.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblBankName.Name = "lblBankName"
+        Me.lblBankName.Size = New System.Drawing.Size(78, 18)
+        Me.lblBankName.StyleController = Me.stccLabelController
+        Me.lblBankName.TabIndex = 0
+        Me.lblBankName.Text = "Bank Name"
+        '
+        'ctxtAccountNumber
+        '
+        Me.ctxtAccountNumber.EnterMoveNextControl = True
+        Me.ctxtAccountNumber.Location = New System.Drawing.Point(444, 30)
+        Me.ctxtAccountNumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtAccountNumber.Name = "ctxtAccountNumber"
+        Me.ctxtAccountNumber.Properties.AutoHeight = False
+        Me.ctxtAccountNumber.Properties.MaxLength = 30
+        Me.ctxtAccountNumber.Size = New System.Drawing.Size(99, 23)
+        Me.ctxtAccountNumber.StyleController = Me.stccTextController
+        Me.ctxtAccountNumber.TabIndex = 5
+        '
+        'ctxtBankName
+        '
+        Me.ctxtBankName.EnterMoveNextControl = True
+        Me.ctxtBankName.Location = New System.Drawing.Point(118, 32)
+        Me.ctxtBankName.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtBankName.Name = "ctxtBankName"
+        Me.ctxtBankName.Properties.AutoHeight = False
+        Me.ctxtBankName.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtBankName.Properties.MaxLength = 20
+        Me.ctxtBankName.Size = New System.Drawing.Size(227, 23)
+        Me.ctxtBankName.StyleController = Me.stccTextController
+        Me.ctxtBankName.TabIndex = 4
+        '
+        'GrpAddressDetails
+        '
+        Me.GrpAddressDetails.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GrpAddressDetails.Appearance.Options.UseFont = True
+        Me.GrpAddressDetails.AppearanceCaption.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GrpAddressDetails.AppearanceCaption.Options.UseFont = True
+        Me.GrpAddressDetails.Controls.Add(Me.leStateMast)
+        Me.GrpAddressDetails.Controls.Add(Me.leCityMast)
+        Me.GrpAddressDetails.Controls.Add(Me.chkSendSMS)
+        Me.GrpAddressDetails.Controls.Add(Me.lblEmailId)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtEmailID)
+        Me.GrpAddressDetails.Controls.Add(Me.lblMobileNumber)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtMobileNumber)
+        Me.GrpAddressDetails.Controls.Add(Me.lblFaxNumber)
+        Me.GrpAddressDetails.Controls.Add(Me.lblContactPerson)
+        Me.GrpAddressDetails.Controls.Add(Me.lblPhonenumber)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtContactPerson)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtFaxnumber)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtPhonenumber)
+        Me.GrpAddressDetails.Controls.Add(Me.lblPincode)
+        Me.GrpAddressDetails.Controls.Add(Me.lblCountry)
+        Me.GrpAddressDetails.Controls.Add(Me.lblState)
+        Me.GrpAddressDetails.Controls.Add(Me.lblCityname)
+        Me.GrpAddressDetails.Controls.Add(Me.lblAddressDetails)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtPinCode)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtCountry)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtAddress3)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtAddress2)
+        Me.GrpAddressDetails.Controls.Add(Me.ctxtAddress1)
+        Me.GrpAddressDetails.Location = New System.Drawing.Point(4, 244)
+        Me.GrpAddressDetails.Margin = New System.Windows.Forms.Padding(4)
+        Me.GrpAddressDetails.Name = "GrpAddressDetails"
+        Me.GrpAddressDetails.Size = New System.Drawing.Size(549, 238)
+        Me.GrpAddressDetails.TabIndex = 1
+        Me.GrpAddressDetails.Text = "Address Details"
+        '
+        'leStateMast
+        '
+        Me.leStateMast.EnterMoveNextControl = True
+        Me.leStateMast.Location = New System.Drawing.Point(118, 132)
+        Me.leStateMast.Name = "leStateMast"
+        Me.leStateMast.Properties.AutoHeight = False
+        Me.leStateMast.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leStateMast.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("state_code", 150, "Code"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("state_name", "Name", 300, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default])})
+        Me.leStateMast.Properties.DisplayMember = "state_name"
+        Me.leStateMast.Properties.NullText = ""
+        Me.leStateMast.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leStateMast.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
+        Me.leStateMast.Size = New System.Drawing.Size(166, 23)
+        Me.leStateMast.StyleController = Me.stccTextController
+        Me.leStateMast.TabIndex = 15
+        '
+        'leCityMast
+        '
+        Me.leCityMast.EnterMoveNextControl = True
+        Me.leCityMast.Location = New System.Drawing.Point(118, 107)
+        Me.leCityMast.Name = "leCityMast"
+        Me.leCityMast.Properties.AutoHeight = False
+        Me.leCityMast.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.leCityMast.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("city_code", 150, "Code"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("city_name", "Name", 300, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default])})
+        Me.leCityMast.Properties.DisplayMember = "city_name"
+        Me.leCityMast.Properties.NullText = ""
+        Me.leCityMast.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
+        Me.leCityMast.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
+        Me.leCityMast.Size = New System.Drawing.Size(166, 23)
+        Me.leCityMast.StyleController = Me.stccTextController
+        Me.leCityMast.TabIndex = 13
+        '
+        'chkSendSMS
+        '
+        Me.chkSendSMS.Location = New System.Drawing.Point(453, 183)
+        Me.chkSendSMS.Name = "chkSendSMS"
+        Me.chkSendSMS.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+        Me.chkSendSMS.Properties.Appearance.Options.UseBackColor = True
+        Me.chkSendSMS.Properties.Caption = "Send SMS"
+        Me.chkSendSMS.Properties.GlyphAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.chkSendSMS.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.chkSendSMS.Size = New System.Drawing.Size(90, 23)
+        Me.chkSendSMS.StyleController = Me.stccTextController
+        Me.chkSendSMS.TabIndex = 20
+        '
+        'lblEmailId
+        '
+        Me.lblEmailId.Location = New System.Drawing.Point(13, 208)
+        Me.lblEmailId.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblEmailId.Name = "lblEmailId"
+        Me.lblEmailId.Size = New System.Drawing.Size(57, 18)
+        Me.lblEmailId.StyleController = Me.stccLabelController
+        Me.lblEmailId.TabIndex = 8
+        Me.lblEmailId.Text = "Email ID"
+        '
+        'ctxtEmailID
+        '
+        Me.ctxtEmailID.EnterMoveNextControl = True
+        Me.ctxtEmailID.Location = New System.Drawing.Point(118, 208)
+        Me.ctxtEmailID.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtEmailID.Name = "ctxtEmailID"
+        Me.ctxtEmailID.Properties.AutoHeight = False
+        Me.ctxtEmailID.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Lower
+        Me.ctxtEmailID.Properties.MaxLength = 80
+        Me.ctxtEmailID.Size = New System.Drawing.Size(166, 23)
+        Me.ctxtEmailID.StyleController = Me.stccTextController
+        Me.ctxtEmailID.TabIndex = 21
+        '
+        'lblMobileNumber
+        '
+        Me.lblMobileNumber.Location = New System.Drawing.Point(13, 183)
+        Me.lblMobileNumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblMobileNumber.Name = "lblMobileNumber"
+        Me.lblMobileNumber.Size = New System.Drawing.Size(43, 18)
+        Me.lblMobileNumber.StyleController = Me.stccLabelController
+        Me.lblMobileNumber.TabIndex = 7
+        Me.lblMobileNumber.Text = "Mobile"
+        '
+        'ctxtMobileNumber
+        '
+        Me.ctxtMobileNumber.EnterMoveNextControl = True
+        Me.ctxtMobileNumber.Location = New System.Drawing.Point(118, 182)
+        Me.ctxtMobileNumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtMobileNumber.Name = "ctxtMobileNumber"
+        Me.ctxtMobileNumber.Properties.AutoHeight = False
+        Me.ctxtMobileNumber.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtMobileNumber.Properties.MaxLength = 20
+        Me.ctxtMobileNumber.Size = New System.Drawing.Size(166, 23)
+        Me.ctxtMobileNumber.StyleController = Me.stccTextController
+        Me.ctxtMobileNumber.TabIndex = 19
+        '
+        'lblFaxNumber
+        '
+        Me.lblFaxNumber.Location = New System.Drawing.Point(292, 157)
+        Me.lblFaxNumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblFaxNumber.Name = "lblFaxNumber"
+        Me.lblFaxNumber.Size = New System.Drawing.Size(23, 18)
+        Me.lblFaxNumber.StyleController = Me.stccLabelController
+        Me.lblFaxNumber.TabIndex = 6
+        Me.lblFaxNumber.Text = "Fax"
+        '
+        'lblContactPerson
+        '
+        Me.lblContactPerson.Location = New System.Drawing.Point(288, 208)
+        Me.lblContactPerson.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblContactPerson.Name = "lblContactPerson"
+        Me.lblContactPerson.Size = New System.Drawing.Size(100, 18)
+        Me.lblContactPerson.StyleController = Me.stccLabelController
+        Me.lblContactPerson.TabIndex = 9
+        Me.lblContactPerson.Text = "Contact Person"
+        '
+        'lblPhonenumber
+        '
+        Me.lblPhonenumber.Location = New System.Drawing.Point(13, 157)
+        Me.lblPhonenumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblPhonenumber.Name = "lblPhonenumber"
+        Me.lblPhonenumber.Size = New System.Drawing.Size(45, 18)
+        Me.lblPhonenumber.StyleController = Me.stccLabelController
+        Me.lblPhonenumber.TabIndex = 5
+        Me.lblPhonenumber.Text = "Phone"
+        '
+        'ctxtContactPerson
+        '
+        Me.ctxtContactPerson.EnterMoveNextControl = True
+        Me.ctxtContactPerson.Location = New System.Drawing.Point(394, 208)
+        Me.ctxtContactPerson.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtContactPerson.Name = "ctxtContactPerson"
+        Me.ctxtContactPerson.Properties.AutoHeight = False
+        Me.ctxtContactPerson.Properties.MaxLength = 30
+        Me.ctxtContactPerson.Size = New System.Drawing.Size(150, 23)
+        Me.ctxtContactPerson.StyleController = Me.stccTextController
+        Me.ctxtContactPerson.TabIndex = 22
+        '
+        'ctxtFaxnumber
+        '
+        Me.ctxtFaxnumber.EditValue = ""
+        Me.ctxtFaxnumber.EnterMoveNextControl = True
+        Me.ctxtFaxnumber.Location = New System.Drawing.Point(368, 157)
+        Me.ctxtFaxnumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtFaxnumber.Name = "ctxtFaxnumber"
+        Me.ctxtFaxnumber.Properties.AppearanceDisabled.Options.UseTextOptions = True
+        Me.ctxtFaxnumber.Properties.AppearanceDisabled.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.ctxtFaxnumber.Properties.AutoHeight = False
+        Me.ctxtFaxnumber.Properties.Mask.PlaceHolder = Global.Microsoft.VisualBasic.ChrW(32)
+        Me.ctxtFaxnumber.Properties.MaxLength = 20
+        Me.ctxtFaxnumber.Size = New System.Drawing.Size(175, 23)
+        Me.ctxtFaxnumber.StyleController = Me.stccTextController
+        Me.ctxtFaxnumber.TabIndex = 18
+        '
+        'ctxtPhonenumber
+        '
+        Me.ctxtPhonenumber.EnterMoveNextControl = True
+        Me.ctxtPhonenumber.Location = New System.Drawing.Point(118, 157)
+        Me.ctxtPhonenumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtPhonenumber.Name = "ctxtPhonenumber"
+        Me.ctxtPhonenumber.Properties.AutoHeight = False
+        Me.ctxtPhonenumber.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtPhonenumber.Properties.MaxLength = 20
+        Me.ctxtPhonenumber.Size = New System.Drawing.Size(166, 23)
+        Me.ctxtPhonenumber.StyleController = Me.stccTextController
+        Me.ctxtPhonenumber.TabIndex = 17
+        '
+        'lblPincode
+        '
+        Me.lblPincode.Location = New System.Drawing.Point(382, 107)
+        Me.lblPincode.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblPincode.Name = "lblPincode"
+        Me.lblPincode.Size = New System.Drawing.Size(58, 18)
+        Me.lblPincode.StyleController = Me.stccLabelController
+        Me.lblPincode.TabIndex = 2
+        Me.lblPincode.Text = "Pin Code"
+        '
+        'lblCountry
+        '
+        Me.lblCountry.Location = New System.Drawing.Point(292, 132)
+        Me.lblCountry.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblCountry.Name = "lblCountry"
+        Me.lblCountry.Size = New System.Drawing.Size(53, 18)
+        Me.lblCountry.StyleController = Me.stccLabelController
+        Me.lblCountry.TabIndex = 4
+        Me.lblCountry.Text = "Country"
+        '
+        'lblState
+        '
+        Me.lblState.Location = New System.Drawing.Point(12, 132)
+        Me.lblState.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblState.Name = "lblState"
+        Me.lblState.Size = New System.Drawing.Size(35, 18)
+        Me.lblState.StyleController = Me.stccLabelController
+        Me.lblState.TabIndex = 3
+        Me.lblState.Text = "State"
+        '
+        'lblCityname
+        '
+        Me.lblCityname.Location = New System.Drawing.Point(12, 107)
+        Me.lblCityname.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblCityname.Name = "lblCityname"
+        Me.lblCityname.Size = New System.Drawing.Size(27, 18)
+        Me.lblCityname.StyleController = Me.stccLabelController
+        Me.lblCityname.TabIndex = 1
+        Me.lblCityname.Text = "City"
+        '
+        'lblAddressDetails
+        '
+        Me.lblAddressDetails.Location = New System.Drawing.Point(12, 31)
+        Me.lblAddressDetails.Margin = New System.Windows.Forms.Padding(4)
+        Me.lblAddressDetails.Name = "lblAddressDetails"
+        Me.lblAddressDetails.Size = New System.Drawing.Size(51, 18)
+        Me.lblAddressDetails.StyleController = Me.stccLabelController
+        Me.lblAddressDetails.TabIndex = 0
+        Me.lblAddressDetails.Text = "Address"
+        '
+        'ctxtPinCode
+        '
+        Me.ctxtPinCode.EnterMoveNextControl = True
+        Me.ctxtPinCode.Location = New System.Drawing.Point(463, 107)
+        Me.ctxtPinCode.Name = "ctxtPinCode"
+        Me.ctxtPinCode.Properties.Appearance.Options.UseTextOptions = True
+        Me.ctxtPinCode.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.ctxtPinCode.Properties.AppearanceDisabled.Options.UseTextOptions = True
+        Me.ctxtPinCode.Properties.AppearanceDisabled.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.ctxtPinCode.Properties.AppearanceFocused.Options.UseTextOptions = True
+        Me.ctxtPinCode.Properties.AppearanceFocused.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.ctxtPinCode.Properties.AppearanceReadOnly.Options.UseTextOptions = True
+        Me.ctxtPinCode.Properties.AppearanceReadOnly.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.ctxtPinCode.Properties.AutoHeight = False
+        Me.ctxtPinCode.Properties.Mask.EditMask = "[0-9]+"
+        Me.ctxtPinCode.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtPinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
+        Me.ctxtPinCode.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.ctxtPinCode.Properties.MaxLength = 6
+        Me.ctxtPinCode.Size = New System.Drawing.Size(80, 23)
+        Me.ctxtPinCode.StyleController = Me.stccTextController
+        Me.ctxtPinCode.TabIndex = 14
+        '
+        'ctxtCountry
+        '
+        Me.ctxtCountry.EnterMoveNextControl = True
+        Me.ctxtCountry.Location = New System.Drawing.Point(368, 132)
+        Me.ctxtCountry.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtCountry.Name = "ctxtCountry"
+        Me.ctxtCountry.Properties.AutoHeight = False
+        Me.ctxtCountry.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtCountry.Properties.MaxLength = 25
+        Me.ctxtCountry.Size = New System.Drawing.Size(175, 23)
+        Me.ctxtCountry.StyleController = Me.stccTextController
+        Me.ctxtCountry.TabIndex = 16
+        '
+        'ctxtAddress3
+        '
+        Me.ctxtAddress3.EnterMoveNextControl = True
+        Me.ctxtAddress3.Location = New System.Drawing.Point(118, 82)
+        Me.ctxtAddress3.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtAddress3.Name = "ctxtAddress3"
+        Me.ctxtAddress3.Properties.AutoHeight = False
+        Me.ctxtAddress3.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAddress3.Properties.MaxLength = 40
+        Me.ctxtAddress3.Size = New System.Drawing.Size(425, 23)
+        Me.ctxtAddress3.StyleController = Me.stccTextController
+        Me.ctxtAddress3.TabIndex = 12
+        '
+        'ctxtAddress2
+        '
+        Me.ctxtAddress2.EnterMoveNextControl = True
+        Me.ctxtAddress2.Location = New System.Drawing.Point(118, 56)
+        Me.ctxtAddress2.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtAddress2.Name = "ctxtAddress2"
+        Me.ctxtAddress2.Properties.AutoHeight = False
+        Me.ctxtAddress2.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAddress2.Properties.MaxLength = 40
+        Me.ctxtAddress2.Size = New System.Drawing.Size(425, 23)
+        Me.ctxtAddress2.StyleController = Me.stccTextController
+        Me.ctxtAddress2.TabIndex = 11
+        '
+        'ctxtAddress1
+        '
+        Me.ctxtAddress1.EnterMoveNextControl = True
+        Me.ctxtAddress1.Location = New System.Drawing.Point(118, 31)
+        Me.ctxtAddress1.Margin = New System.Windows.Forms.Padding(4)
+        Me.ctxtAddress1.Name = "ctxtAddress1"
+        Me.ctxtAddress1.Properties.AutoHeight = False
+        Me.ctxtAddress1.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctxtAddress1.Properties.Mask.IgnoreMaskBlank = False
+        Me.ctxtAddress1.Properties.MaxLength = 40
+        Me.ctxtAddress1.Size = New System.Drawing.Size(425, 23)
+        Me.ctxtAddress1.StyleController = Me.stccTextController
+        Me.ctxtAddress1.TabIndex = 10
+        '
+        'frmidbiicmsdstmast
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(556, 575)
+        Me.Controls.Add(Me.GrpAddressDetails)
+        Me.Controls.Add(Me.GrpBankDetails)
+        Me.Controls.Add(Me.GrpMITARIXInformation)
+        Me.Controls.Add(Me.barDockControlLeft)
+        Me.Controls.Add(Me.barDockControlRight)
+        Me.Controls.Add(Me.barDockControlBottom)
+        Me.Controls.Add(Me.barDockControlTop)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.Name = "frmidbiicmsdstmast"
+        Me.Text = "NORBENO ICMS DST Master Maintenance"
+        CType(Me.GrpMITARIXInformation, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GrpMITARIXInformation.ResumeLayout(False)
+        Me.GrpMITARIXInformation.PerformLayout()
+        CType(Me.stccLabelController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtPANNumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.stccTextController, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAgentCategoryName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leAgentCategoryCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtTeamLeaderDSTName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leTeamLeaderDSTCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtNORBENOBarnchName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leBranchCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtNORBENOCityName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leCityCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtNORBENORegionName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leRegionCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtICMSDSTName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtICMSDSTCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DxErrorProvider, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DxValidationProvider, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.imgIDBIICMSTmast, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.brMainMenu, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GrpBankDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GrpBankDetails.ResumeLayout(False)
+        Me.GrpBankDetails.PerformLayout()
+        CType(Me.chkEmployee.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtMICRCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtBranchName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAccountNumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtBankName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GrpAddressDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GrpAddressDetails.ResumeLayout(False)
+        Me.GrpAddressDetails.PerformLayout()
+        CType(Me.leStateMast.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.leCityMast.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSendSMS.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtEmailID.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtMobileNumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtContactPerson.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtFaxnumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtPhonenumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtPinCode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtCountry.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAddress3.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAddress2.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctxtAddress1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class

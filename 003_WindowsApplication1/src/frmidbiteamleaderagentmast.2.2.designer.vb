@@ -1,0 +1,4 @@
+Partial Class frmidbiteamleaderagentmast
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmidbiteamleaderdstmast
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

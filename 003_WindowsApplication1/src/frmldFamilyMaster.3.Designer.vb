@@ -1,0 +1,51 @@
+Partial Class frmLDfamilymaster
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ctxtfamilycity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfamilyadd3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfamilyadd2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfamilyadd1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblfamilyadd1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilyadd2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilyadd3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilycity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilystate As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilypin As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilycountry As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilymobile As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranchcode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilyinterestac As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilyinstitutionflag As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblfamilyomgeoacronym As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leldfirmname As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblldfirmname As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Repocomboyn As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn12 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn13 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn14 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn15 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents DNFillDisplay As DevExpress.XtraEditors.DataNavigator
+    Friend WithEvents chkSaveToNSDL As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ccboDPID As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents chkSaveToCDSL As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkblockfamily As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkomgeoctm As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkOPTOutflag As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents leDomocile As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem14 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem13 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtFaxnumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem19 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ImageCollectionNewM As DevExpress.Utils.ImageCollection
+End Class

@@ -1,0 +1,50 @@
+Partial Public Class rptLDClosureLet
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+    Friend WithEvents Detail As DevExpress.XtraReports.UI.DetailBand
+    Friend WithEvents TopMargin As DevExpress.XtraReports.UI.TopMarginBand
+    Friend WithEvents BottomMargin As DevExpress.XtraReports.UI.BottomMarginBand
+    Friend WithEvents GroupHeader1 As DevExpress.XtraReports.UI.GroupHeaderBand
+    Friend WithEvents logoReportHeader As DevExpress.XtraReports.UI.XRPictureBox
+    Friend WithEvents XrLabel36 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents xrlblcompanyadd3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents xrlblcompanyadd2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents xrlblCompanyHeader As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents xrlblcompanyadd1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrTable6 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow33 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell22 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents lblTerminalCode As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrTable5 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow22 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell21 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTable12 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow58 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents XrTableCell25 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTable7 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow34 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label2 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow36 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label3 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow37 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label4 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow38 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label5 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow39 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label7 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow40 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label8 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow41 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label9 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow42 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label10 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow43 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label11 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow44 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label12 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow45 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label13 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow46 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents label14 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents XrTableRow47 As DevExpress.XtraReports.UI.XRTableRow
+End Class

@@ -1,0 +1,4 @@
+Partial Class rptModifyAddress
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class rptMofificationLet
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

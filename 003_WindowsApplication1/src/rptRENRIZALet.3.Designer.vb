@@ -1,0 +1,4 @@
+Partial Class rptRENRIZALet
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class rptstatusforbranch
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

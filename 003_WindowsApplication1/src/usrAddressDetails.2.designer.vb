@@ -1,0 +1,5 @@
+Partial Class usrAddressDetails
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents CcmdxValidationProvider1 As CCMDXValidationProvider
+End Class

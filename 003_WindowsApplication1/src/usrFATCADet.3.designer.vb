@@ -1,0 +1,50 @@
+Partial Class UsrFATCADet
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents ctxtFatcaSHTaxPayID1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem540 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtFatcaTaxPayID1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem541 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup45 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtSpanChargeCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCurDealerCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leFatcaDataSource As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaAddressType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaIDProof1 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaIDProof2 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaIDProof3 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaIDProof4 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaSourceWealth As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaFFIFlag As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaExchangeList As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaUccCategory As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaCountryofBirth As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaTaxResidence1 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaTaxResidence2 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaTaxResidence3 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaTaxResidence4 As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatcaCorporateService As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtFatcaGIINNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leFatcaTaxexemptcode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtFatcaNatureofBusiness As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents tbpagFatcaDetails As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup50 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem568 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem569 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem570 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem571 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem572 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem573 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem574 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem575 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem576 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem595 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem577 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem578 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem579 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem580 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem581 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem582 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem583 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem584 As DevExpress.XtraLayout.LayoutControlItem
+End Class

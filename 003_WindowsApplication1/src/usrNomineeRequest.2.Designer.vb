@@ -1,0 +1,4 @@
+Partial Class usrNomineeRequest
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class

@@ -1,0 +1,44 @@
+Imports CCMService.DAL
+Public Class EmailUpdate
+    Inherits System.Web.UI.Page
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim SubscriberNo As String = Request("SubscriberNo")
+        Dim Email As String = Request("Email")
+
+        Dim configID = System.Configuration.ConfigurationManager.AppSettings(Key_ID)
+        Dim configName = System.Configuration.ConfigurationManager.AppSettings(Key_DAO)
+        Dim configPass = System.Configuration.ConfigurationManager.AppSettings(Key_Pass)
+        Dim DbID As String = CCMServiceCryptoEngine.Decrypt(configID, "<DB_ID_DECRYPTION_KEY>")
+        Dim DbName As String = CCMServiceCryptoEngine.Decrypt(configName, Key_DAO)
+        Dim DbPass As String = CCMServiceCryptoEngine.Decrypt(configPass, "<DB_PASSWORD_DECRYPTION_KEY>")
+
+        Dim dbConn As CCMConnection = New CCMConnection()
+
+        If (Not String.IsNullOrWhiteSpace(SubscriberNo)) Then
+            Dim InvoicesQuery As String = String.Empty
+
+            InvoicesQuery = String.Empty
+
+            InvoicesQuery = "Update SUBSCRIBERS set FREE_TEXT7 = FREE_TEXT9 Where SUBSCRIBER_NO ='" & Replace(SubscriberNo, "'", "''") & "'"
+
+            InvoicesQuery = InvoicesQuery & " And FREE_TEXT9 ='" & Replace(Email, "'", "''") & "'"
+
+            Dim dbConnect As String = String.Empty
+
+            dbConnect = CStr(dbConn.LD_Connect(DbID, DbName, DbPass))
+
+            Dim obj As Integer = 0
+            Try
+                obj = dbConn.LD_ExecuteQuery(InvoicesQuery)
+                h4.InnerText = "Update Sucessfully"
+            Catch ex As Exception
+                h4.InnerText = "Error Occured, Please try again"
+
+            End Try
+
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,5 @@
+Imports DevExpress.XtraReports.UI
+
+Public Class Report1
+
+End Class

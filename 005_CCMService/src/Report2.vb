@@ -1,0 +1,4 @@
+Imports DevExpress.XtraReports.UI
+Public Class Report2
+
+End Class

@@ -1,0 +1,67 @@
+Partial Class RptKsSpecialBrokDet
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+    Friend WithEvents XrLabel169 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutPercexpiryund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobBrokRtHydund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobOpPosIntund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobbrokpercund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarrybrokpercund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryMinperShund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraMinperShund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutDelAsCarryMinperShund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutDelAsIntraMinperShund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpiryMinperShund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpDelAstMinbrokPSund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntrDelAstMinbrokPSund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryDelAstMinbrokPSund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraMinbrokPSund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryMinbrokPSund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryBrokperLotund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntrBrokperLotund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryDelAstBrokPLund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraBrokperLotund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpiryBrokperLotund1 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel204 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel206 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel207 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel209 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel210 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutPercexpiryund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobBrokRtHydund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobOpPosIntund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobbrokpercund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarrybrokpercund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryMinperShund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraMinperShund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutDelAsCarryMinperShund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutDelAsIntraMinperShund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpiryMinperShund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpDelAstMinbrokPSund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntrDelAstMinbrokPSund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryDelAstMinbrokPSund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraMinbrokPSund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryMinbrokPSund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryBrokperLotund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntrBrokperLotund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryDelAstBrokPLund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraBrokperLotund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpiryBrokperLotund2 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel243 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel245 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel246 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel250 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents XrLabel251 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutPercexpiryund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobBrokRtHydund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobOpPosIntund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutJobbrokpercund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarrybrokpercund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutCarryMinperShund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutIntraMinperShund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutDelAsCarryMinperShund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutDelAsIntraMinperShund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpiryMinperShund3 As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents ctxtFutExpDelAstMinbrokPSund3 As DevExpress.XtraReports.UI.XRLabel
+
+End Class

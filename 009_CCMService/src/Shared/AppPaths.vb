@@ -1,0 +1,10 @@
+Namespace [Shared]
+    Module AppPaths
+        Public Connection As CCMService.DAL.CCMConnection = Nothing
+        ''' <summary>
+        ''' Both paths end in a separator, so a file name can be appended directly.
+        ''' </summary>
+        Public ReadOnly ArchiveFolder As String = String.Concat(AppDomain.CurrentDomain.BaseDirectory, "PLACEHOLDER\")
+        Public ReadOnly TempFolder As String = String.Concat(AppDomain.CurrentDomain.BaseDirectory, "PLACEHOLDER\")
+    End Module
+End Namespace
