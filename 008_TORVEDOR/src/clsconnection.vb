@@ -27,6 +27,10 @@ Public Class clsconnection
     Public gcencrkey As String = ""
     Public DefaultFirm As String = ""
     Public gcsingledatabase As String = ""
+    ''' <summary>
+    ''' Schema prefix put before table names in clsUtility's SQL; empty, the tables are named bare.
+    ''' </summary>
+    Public lcInsHead As String = ""
 
     Enum LoginType
         HO
@@ -58,7 +62,7 @@ Public Class clsconnection
 
             ' On a first call gcencryptprofile is still unset, so this read goes through the plain
             ' adapter path, not the encrypted procedure.
-            lcquery = "Select encryptedprofile,financialyear,defaultfirm from softcontrol"
+            lcquery = "Select encryptedprofile,financialyear,defaultfirm,singledatabase from softcontrol"
             lcresult = LD_DataTable(lcquery)
 
             If lcresult IsNot Nothing Then

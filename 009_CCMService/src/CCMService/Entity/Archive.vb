@@ -12,6 +12,9 @@ Public Class Archive
         IfNewer
         ''' <summary>上書きしない</summary>
         Never
+        Yes = Always
+        [TRUE] = Always
+        No = Never
     End Enum
     ''' <summary>圧縮されたファイルに加えて、実行するアクション　</summary>
     Public Enum ArchiveAction As Integer
@@ -23,6 +26,8 @@ Public Class Archive
         [Error]
         ''' <summary>上書きリクエストは無視する</summary>
         Ignore
+        Add = Merge
+        Create = Replace
     End Enum
 
     ''' <summary>返送用形式　ファイル名称とバイトとに分けて返却</summary>

@@ -21,7 +21,7 @@ Public Class XMLOperation
         End If
         ' The message is read from the shared connection after the query, whatever the outcome.
         pcErrorMsg = AppPaths.Connection.gcMessage
-        Dim loTable As DataTable = objResult.ctToDataTable
+        Dim loTable As DataTable = ctToDataTable(objResult)
 
         ' The table name follows the file name, so the XML element names match the file.
         loTable.TableName = Archive.FileNameWithoutExten(pcXmlFileName)
@@ -31,7 +31,7 @@ Public Class XMLOperation
         loTable.WriteXml(lcXmlFileName, XmlWriteMode.WriteSchema)
 
         ' The flag reports the query result, not the file write.
-        Return New Tuple(Of String, Boolean)(lcXmlFileName, objResult.ctSuccess())
+        Return New Tuple(Of String, Boolean)(lcXmlFileName, ctSuccess(objResult))
     End Function
     ''' <summary>
     ''' Only the DataTable path uses the connection passed in. The Dataset path and the error
@@ -47,13 +47,13 @@ Public Class XMLOperation
             objResult = AppPaths.Connection.LD_DataSet(pcQuery)
         End If
         pcErrorMsg = AppPaths.Connection.gcMessage
-        Dim loTable As DataTable = objResult.ctToDataTable
+        Dim loTable As DataTable = ctToDataTable(objResult)
 
         loTable.TableName = Archive.FileNameWithoutExten(pcXmlFileName)
         ChangeDateTimeFormat(loTable)
         loTable.WriteXml(lcXmlFileName, XmlWriteMode.WriteSchema)
 
-        Return New Tuple(Of String, Boolean)(lcXmlFileName, objResult.ctSuccess())
+        Return New Tuple(Of String, Boolean)(lcXmlFileName, ctSuccess(objResult))
     End Function
     ''' <summary>
     ''' Only DataType.DataTable runs the query. Otherwise an empty, columnless table is written. The
