@@ -51,7 +51,7 @@ Public Class AutoUpdate
             If _CheckUpdateThreadStarted = False Then
                 If String.IsNullOrEmpty(_Destination.Trim) Then
                     Dim ps As Process()
-                    ps = Process.GetProcesses()
+                    ps = Process.GetProcessesByName("ZENSATRO")
                     For Each P As Process In ps
                         If P.ProcessName.Trim.ToUpper = "ZENSATRO" Then
                             P.Kill()
