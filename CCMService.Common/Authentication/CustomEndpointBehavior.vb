@@ -14,7 +14,7 @@ Namespace Authentication
         End Sub
 
         Public Sub ApplyClientBehavior(endpoint As ServiceEndpoint, clientRuntime As ClientRuntime) Implements IEndpointBehavior.ApplyClientBehavior
-            clientRuntime.ClientMessageInspectors.Add(Me)
+            clientRuntime.MessageInspectors.Add(Me)
         End Sub
 
         Public Function BeforeSendRequest(ByRef request As Message, channel As System.ServiceModel.IClientChannel) As Object Implements IClientMessageInspector.BeforeSendRequest

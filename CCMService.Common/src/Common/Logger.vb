@@ -16,7 +16,7 @@ Namespace Common
             Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, pcPrefix & "_" & Date.Now.ToString("yyyyMMdd") & ".log")
         End Function
 
-        Public Shared Sub WriteLog(ByVal pCategory As LogCategory, Optional ByVal pcMessage As String = "")
+        Public Shared Sub WriteLog(ByVal pCategory As LogCategory, ByVal pcMessage As String)
             WriteLine("CCMLog", pCategory.ToString(), pcMessage)
         End Sub
 

@@ -1,0 +1,9 @@
+''' <summary>
+''' Names of the service's appSettings that hold its own database login, encrypted with
+''' CommonCryptoEngine (read by the EmailUpdate page).
+''' </summary>
+Public Module ConfigKeys
+    Public Const Key_ID As String = "DbUserId"
+    Public Const Key_DAO As String = "DbName"
+    Public Const Key_Pass As String = "DbPassword"
+End Module
