@@ -85,60 +85,60 @@ Public Class splshVersionUpdate
                 ' Each file is copied only when it sits beside this updater; files not present
                 ' there are skipped, and a copy overwrites any existing file.
                 If System.IO.File.Exists(Application.StartupPath + "\dcc.exe") Then
-                    File.Copy(lcldccmpath + "\dcc.exe", lcldccmpath + "\dcc.exe", True)
+                    File.Copy(Application.StartupPath + "\dcc.exe", lcldccmpath + "\dcc.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\dcc.exe.config") Then
-                    File.Copy(lcldccmpath + "\dcc.exe.config", lcldccmpath + "\dcc.exe.config", True)
+                    File.Copy(Application.StartupPath + "\dcc.exe.config", lcldccmpath + "\dcc.exe.config", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Client.exe") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Client.exe", lcldccmpath + "\NPCS6.Client.exe", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Client.exe", lcldccmpath + "\NPCS6.Client.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Client.exe.config") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Client.exe.config", lcldccmpath + "\NPCS6.Client.exe.config", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Client.exe.config", lcldccmpath + "\NPCS6.Client.exe.config", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Data.dll") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Data.dll", lcldccmpath + "\NPCS6.Data.dll", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Data.dll", lcldccmpath + "\NPCS6.Data.dll", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Data.Repo.dll") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Data.Repo.dll", lcldccmpath + "\NPCS6.Data.Repo.dll", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Data.Repo.dll", lcldccmpath + "\NPCS6.Data.Repo.dll", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Reports.exe") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Reports.exe", lcldccmpath + "\NPCS6.Reports.exe", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Reports.exe", lcldccmpath + "\NPCS6.Reports.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Reports.exe.config") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Reports.exe.config", lcldccmpath + "\NPCS6.Reports.exe.config", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Reports.exe.config", lcldccmpath + "\NPCS6.Reports.exe.config", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\dcc.pdb") Then
-                    File.Copy(lcldccmpath + "\dcc.pdb", lcldccmpath + "\dcc.pdb", True)
+                    File.Copy(Application.StartupPath + "\dcc.pdb", lcldccmpath + "\dcc.pdb", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Client.pdb") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Client.pdb", lcldccmpath + "\NPCS6.Client.pdb", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Client.pdb", lcldccmpath + "\NPCS6.Client.pdb", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Data.desktop.pdb") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Data.desktop.pdb", lcldccmpath + "\NPCS6.Data.desktop.pdb", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Data.desktop.pdb", lcldccmpath + "\NPCS6.Data.desktop.pdb", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Data.Repo.desktop.pdb") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Data.Repo.desktop.pdb", lcldccmpath + "\NPCS6.Data.Repo.desktop.pdb", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Data.Repo.desktop.pdb", lcldccmpath + "\NPCS6.Data.Repo.desktop.pdb", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Reports.desktop.pdb") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Reports.desktop.pdb", lcldccmpath + "\NPCS6.Reports.desktop.pdb", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Reports.desktop.pdb", lcldccmpath + "\NPCS6.Reports.desktop.pdb", True)
                 End If
 
                 If System.IO.File.Exists(Application.StartupPath + "\DataSyncNew.exe") Then
-                    File.Copy(lcldccmpath + "\DataSyncNew.exe", lcldccmpath + "\DataSyncNew.exe", True)
+                    File.Copy(Application.StartupPath + "\DataSyncNew.exe", lcldccmpath + "\DataSyncNew.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\DataSyncNew.exe.config") Then
-                    File.Copy(lcldccmpath + "\DataSyncNew.exe.config", lcldccmpath + "\DataSyncNew.exe.config", True)
+                    File.Copy(Application.StartupPath + "\DataSyncNew.exe.config", lcldccmpath + "\DataSyncNew.exe.config", True)
                 End If
 
                 If System.IO.File.Exists(Application.StartupPath + "\VALTETIA.NPCS.SyncDeskTop.exe") Then
-                    File.Copy(lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe", lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe", True)
+                    File.Copy(Application.StartupPath + "\VALTETIA.NPCS.SyncDeskTop.exe", lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\VALTETIA.NPCS.SyncDeskTop.exe.config") Then
-                    File.Copy(lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe.config", lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe.config", True)
+                    File.Copy(Application.StartupPath + "\VALTETIA.NPCS.SyncDeskTop.exe.config", lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe.config", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6Setup.exe") Then
-                    File.Copy(lcldccmpath + "\NPCS6Setup.exe", lcldccmpath + "\NPCS6Setup.exe", True)
+                    File.Copy(Application.StartupPath + "\NPCS6Setup.exe", lcldccmpath + "\NPCS6Setup.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6Setup.exe.config") Then
                     ' NPCS6Setup_Update.exe is written only when NPCS6Setup.exe.config is present
@@ -146,7 +146,7 @@ Public Class splshVersionUpdate
                     File.Copy(lcldccmpath + "\NPCS6Setup.exe", lcldccmpath + "\NPCS6Setup_Update.exe", True)
                 End If
                 Dim lclusermanual As Process = New Process()
-                lclusermanual.StartInfo.FileName = "\NPCS6Setup_Update.exe"
+                lclusermanual.StartInfo.FileName = lcldccmpath + "\NPCS6Setup_Update.exe"
                 ' The setup process must be started before End, because End terminates this
                 ' process at once without the usual form closing events.
                 Dim obj As Boolean = lclusermanual.Start()
@@ -156,60 +156,60 @@ Public Class splshVersionUpdate
             ' The version shown was read from dcc.exe before any file was copied.
             If XtraMessageBox.Show("Version No - " & myVSoNum & Chr(13) & "Update installed. Kindly Restart Billing Software", "Version Update - " & Me.Text, MessageBoxButtons.OK) = DialogResult.OK Then
                 If System.IO.File.Exists(Application.StartupPath + "\dcc.exe") Then
-                    File.Copy(lcldccmpath + "\dcc.exe", lcldccmpath + "\dcc.exe", True)
+                    File.Copy(Application.StartupPath + "\dcc.exe", lcldccmpath + "\dcc.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\dcc.exe.config") Then
-                    File.Copy(lcldccmpath + "\dcc.exe.config", lcldccmpath + "\dcc.exe.config", True)
+                    File.Copy(Application.StartupPath + "\dcc.exe.config", lcldccmpath + "\dcc.exe.config", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Client.exe") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Client.exe", lcldccmpath + "\NPCS6.Client.exe", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Client.exe", lcldccmpath + "\NPCS6.Client.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Client.exe.config") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Client.exe.config", lcldccmpath + "\NPCS6.Client.exe.config", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Client.exe.config", lcldccmpath + "\NPCS6.Client.exe.config", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Data.dll") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Data.dll", lcldccmpath + "\NPCS6.Data.dll", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Data.dll", lcldccmpath + "\NPCS6.Data.dll", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Data.Repo.dll") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Data.Repo.dll", lcldccmpath + "\NPCS6.Data.Repo.dll", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Data.Repo.dll", lcldccmpath + "\NPCS6.Data.Repo.dll", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Reports.exe") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Reports.exe", lcldccmpath + "\NPCS6.Reports.exe", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Reports.exe", lcldccmpath + "\NPCS6.Reports.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Reports.exe.config") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Reports.exe.config", lcldccmpath + "\NPCS6.Reports.exe.config", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Reports.exe.config", lcldccmpath + "\NPCS6.Reports.exe.config", True)
                 End If
 
                 If System.IO.File.Exists(Application.StartupPath + "\dcc.pdb") Then
-                    File.Copy(lcldccmpath + "\dcc.pdb", lcldccmpath + "\dcc.pdb", True)
+                    File.Copy(Application.StartupPath + "\dcc.pdb", lcldccmpath + "\dcc.pdb", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Client.pdb") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Client.pdb", lcldccmpath + "\NPCS6.Client.pdb", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Client.pdb", lcldccmpath + "\NPCS6.Client.pdb", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Data.desktop.pdb") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Data.desktop.pdb", lcldccmpath + "\NPCS6.Data.desktop.pdb", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Data.desktop.pdb", lcldccmpath + "\NPCS6.Data.desktop.pdb", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Data.Repo.desktop.pdb") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Data.Repo.desktop.pdb", lcldccmpath + "\NPCS6.Data.Repo.desktop.pdb", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Data.Repo.desktop.pdb", lcldccmpath + "\NPCS6.Data.Repo.desktop.pdb", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6.Reports.desktop.pdb") Then
-                    File.Copy(lcldccmpath + "\NPCS6.Reports.desktop.pdb", lcldccmpath + "\NPCS6.Reports.desktop.pdb", True)
+                    File.Copy(Application.StartupPath + "\NPCS6.Reports.desktop.pdb", lcldccmpath + "\NPCS6.Reports.desktop.pdb", True)
                 End If
 
                 If System.IO.File.Exists(Application.StartupPath + "\DataSyncNew.exe") Then
-                    File.Copy(lcldccmpath + "\DataSyncNew.exe", lcldccmpath + "\DataSyncNew.exe", True)
+                    File.Copy(Application.StartupPath + "\DataSyncNew.exe", lcldccmpath + "\DataSyncNew.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\DataSyncNew.exe.config") Then
-                    File.Copy(lcldccmpath + "\DataSyncNew.exe.config", lcldccmpath + "\DataSyncNew.exe.config", True)
+                    File.Copy(Application.StartupPath + "\DataSyncNew.exe.config", lcldccmpath + "\DataSyncNew.exe.config", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\VALTETIA.NPCS.SyncDeskTop.exe") Then
-                    File.Copy(lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe", lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe", True)
+                    File.Copy(Application.StartupPath + "\VALTETIA.NPCS.SyncDeskTop.exe", lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\VALTETIA.NPCS.SyncDeskTop.exe.config") Then
-                    File.Copy(lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe.config", lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe.config", True)
+                    File.Copy(Application.StartupPath + "\VALTETIA.NPCS.SyncDeskTop.exe.config", lcldccmpath + "\VALTETIA.NPCS.SyncDeskTop.exe.config", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6Setup.exe") Then
-                    File.Copy(lcldccmpath + "\NPCS6Setup.exe", lcldccmpath + "\NPCS6Setup.exe", True)
+                    File.Copy(Application.StartupPath + "\NPCS6Setup.exe", lcldccmpath + "\NPCS6Setup.exe", True)
                 End If
                 If System.IO.File.Exists(Application.StartupPath + "\NPCS6Setup.exe.config") Then
                     File.Copy(lcldccmpath + "\NPCS6Setup.exe", lcldccmpath + "\NPCS6Setup_Update.exe", True)
@@ -218,7 +218,7 @@ Public Class splshVersionUpdate
                 ' the setup starts, and it overwrites any earlier backup.
                 File.Copy(lcldccmpath + "\dcc.exe", lcldccmpath + "\Billing_Backup_V.exe", True)
                 Dim lclusermanual As Process = New Process()
-                lclusermanual.StartInfo.FileName = "\NPCS6Setup_Update.exe"
+                lclusermanual.StartInfo.FileName = lcldccmpath + "\NPCS6Setup_Update.exe"
                 Dim obj As Boolean = lclusermanual.Start()
                 End
             End If

@@ -1,0 +1,293 @@
+' Stand-in for the DevExpress.XtraEditors forms and plain controls (XtraForm, labels, panels, buttons, message box)
+' and DevExpress.XtraSplashScreen: WinForms forms and controls that apply their appearance settings.
+Imports DevExpress.Utils
+Imports DevExpress.LookAndFeel
+Imports DevExpress.XtraEditors.Controls
+
+Namespace DevExpress.XtraEditors
+    Public Enum LabelAutoSizeMode
+        [Default]
+        None
+        Horizontal
+        Vertical
+    End Enum
+
+    Public Enum LineOrientation
+        [Default]
+        Horizontal
+        Vertical
+    End Enum
+
+    Public Enum ImageLocation
+        [Default]
+        TopCenter
+        TopLeft
+        TopRight
+        MiddleCenter
+        MiddleLeft
+        MiddleRight
+        BottomCenter
+        BottomLeft
+        BottomRight
+    End Enum
+
+    ''' <summary>The form's icon.</summary>
+    Public Class FormIconOptions
+        Friend Owner As Form
+        Public Property Image As Image
+        Public Property Icon As Icon
+            Get
+                Return Owner.Icon
+            End Get
+            Set(value As Icon)
+                Owner.Icon = value
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A form with appearance and look-and-feel settings.</summary>
+    Public Class XtraForm
+        Inherits Form
+        Public ReadOnly Property LookAndFeel As New UserLookAndFeel
+        Public ReadOnly Property Appearance As New AppearanceObject
+        Public Property FormBorderEffect As Integer
+        Public ReadOnly Property IconOptions As New FormIconOptions With {.Owner = Me}
+
+        Public Sub New()
+            Appearance.Bind(Me)
+        End Sub
+    End Class
+
+    Public Class XtraUserControl
+        Inherits UserControl
+        Public ReadOnly Property LookAndFeel As New UserLookAndFeel
+        Public ReadOnly Property Appearance As New AppearanceObject
+
+        Public Sub New()
+            Appearance.Bind(Me)
+        End Sub
+    End Class
+
+    ''' <summary>A label; its Appearance sets colours, font and alignment.</summary>
+    Public Class LabelControl
+        Inherits Label
+        Private _mode As LabelAutoSizeMode
+        Public ReadOnly Property Appearance As New AppearanceObject
+        Public Property AllowHtmlString As Boolean
+        Public Property LineVisible As Boolean
+        Public Property LineOrientation As LineOrientation
+        Public Property ImageAlignToText As Integer
+        Public Shadows Property BorderStyle As BorderStyles
+        Public Property StyleController As IStyleController
+        Public Property ToolTipController As ToolTipController
+
+        Public Sub New()
+            AutoSize = True
+            AddHandler Appearance.Changed, Sub()
+                                               Appearance.ApplyTo(Me)
+                                               TextAlign = Appearance.TextOptions.ToContentAlignment(ContentAlignment.TopLeft)
+                                           End Sub
+        End Sub
+
+        Public Property AutoSizeMode As LabelAutoSizeMode
+            Get
+                Return _mode
+            End Get
+            Set(value As LabelAutoSizeMode)
+                _mode = value
+                AutoSize = (value = LabelAutoSizeMode.Default OrElse value = LabelAutoSizeMode.Horizontal)
+            End Set
+        End Property
+
+        Public Shadows Property Image As Image
+            Get
+                Return MyBase.Image
+            End Get
+            Set(value As Image)
+                MyBase.Image = value
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A panel; BorderStyle is the editors' border kind.</summary>
+    Public Class PanelControl
+        Inherits Panel
+        Implements ISupportInitialize
+        Private Sub InitBegin() Implements ISupportInitialize.BeginInit
+        End Sub
+        Private Sub InitEnd() Implements ISupportInitialize.EndInit
+        End Sub
+        Private _border As BorderStyles
+        Public ReadOnly Property Appearance As New AppearanceObject
+        Public ReadOnly Property LookAndFeel As New UserLookAndFeel
+
+        Public Sub New()
+            Appearance.Bind(Me)
+        End Sub
+
+        Public Shadows Property BorderStyle As BorderStyles
+            Get
+                Return _border
+            End Get
+            Set(value As BorderStyles)
+                _border = value
+                MyBase.BorderStyle = If(value = BorderStyles.NoBorder, System.Windows.Forms.BorderStyle.None, If(value = BorderStyles.Style3D, System.Windows.Forms.BorderStyle.Fixed3D, System.Windows.Forms.BorderStyle.FixedSingle))
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A panel with a caption line.</summary>
+    Public Class GroupControl
+        Inherits PanelControl
+        Public ReadOnly Property AppearanceCaption As New AppearanceObject
+        Public Property ShowCaption As Boolean = True
+        Public Property CaptionLocation As Integer
+
+        Public Sub New()
+            Padding = New Padding(2, 20, 2, 2)
+        End Sub
+
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+                Invalidate()
+            End Set
+        End Property
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If Not ShowCaption Then Return
+            Dim font = If(AppearanceCaption.Options.UseFont, AppearanceCaption.Font, Me.Font)
+            Dim color = If(AppearanceCaption.Options.UseForeColor, AppearanceCaption.ForeColor, ForeColor)
+            e.Graphics.FillRectangle(SystemBrushes.ControlLight, 0, 0, Width, 19)
+            TextRenderer.DrawText(e.Graphics, Text, font, New Point(4, 3), color)
+        End Sub
+    End Class
+
+    ''' <summary>A push button.</summary>
+    Public Class SimpleButton
+        Inherits Button
+        Private ReadOnly _options As New SimpleButtonImageOptions
+        Public ReadOnly Property Appearance As New AppearanceObject
+        Public ReadOnly Property AppearancePressed As New AppearanceObject
+        Public ReadOnly Property LookAndFeel As New UserLookAndFeel
+        Public Property ButtonStyle As BorderStyles
+        Public Property AllowFocus As Boolean = True
+        Public Property StyleController As IStyleController
+        Public Property ToolTipController As ToolTipController
+        Public Property ToolTipTitle As String
+        Public Property ToolTip As String
+
+        Public Sub New()
+            AddHandler Appearance.Changed, Sub()
+                                               Appearance.ApplyTo(Me)
+                                               TextAlign = Appearance.TextOptions.ToContentAlignment(ContentAlignment.MiddleCenter)
+                                           End Sub
+        End Sub
+
+        Public Property ImageLocation As ImageLocation
+            Get
+                Return _options.Location
+            End Get
+            Set(value As ImageLocation)
+                _options.Location = value
+                Select Case value
+                    Case ImageLocation.MiddleLeft : ImageAlign = ContentAlignment.MiddleLeft : TextImageRelation = TextImageRelation.ImageBeforeText
+                    Case ImageLocation.MiddleRight : ImageAlign = ContentAlignment.MiddleRight : TextImageRelation = TextImageRelation.TextBeforeImage
+                    Case ImageLocation.TopCenter : ImageAlign = ContentAlignment.TopCenter : TextImageRelation = TextImageRelation.ImageAboveText
+                    Case ImageLocation.MiddleCenter : ImageAlign = ContentAlignment.MiddleCenter
+                End Select
+            End Set
+        End Property
+
+        Public ReadOnly Property ImageOptions As SimpleButtonImageOptions
+            Get
+                _options.Owner = Me
+                Return _options
+            End Get
+        End Property
+
+    End Class
+
+    Public Class SimpleButtonImageOptions
+        Friend Owner As SimpleButton
+        Public Property Location As ImageLocation
+        Public Property ImageList As Object
+        Public Property ImageIndex As Integer = -1
+        Public Property Image As Image
+            Get
+                Return Owner?.Image
+            End Get
+            Set(value As Image)
+                If Owner IsNot Nothing Then Owner.Image = value
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>Shared appearance for the editors that name it as their StyleController.</summary>
+    Public Class StyleController
+        Inherits Component
+        Implements ISupportInitialize, IStyleController
+        Public Sub New()
+        End Sub
+        Public Sub New(container As IContainer)
+            container?.Add(Me)
+        End Sub
+        Public ReadOnly Property Appearance As New AppearanceObject Implements IStyleController.Appearance
+        Public ReadOnly Property AppearanceFocused As New AppearanceObject
+        Public ReadOnly Property AppearanceDisabled As New AppearanceObject
+        Public ReadOnly Property AppearanceDropDown As New AppearanceObject
+        Public ReadOnly Property AppearanceDropDownHeader As New AppearanceObject
+        Public ReadOnly Property AppearanceReadOnly As New AppearanceObject
+        Public ReadOnly Property LookAndFeel As New UserLookAndFeel
+        Public Shadows Property BorderStyle As BorderStyles
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>The message box: shows a WinForms MessageBox and returns the button pressed.</summary>
+    Public NotInheritable Class XtraMessageBox
+        Private Sub New()
+        End Sub
+        Public Shared Property AllowCustomLookAndFeel As Boolean
+        Public Shared Property SmartTextWrap As Boolean
+
+        Public Shared Function Show(text As String, Optional caption As String = "", Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As MessageBoxIcon = MessageBoxIcon.None, Optional defaultButton As MessageBoxDefaultButton = MessageBoxDefaultButton.Button1) As DialogResult
+            Return MessageBox.Show(text, caption, buttons, icon, defaultButton)
+        End Function
+        Public Shared Function Show(owner As IWin32Window, text As String, Optional caption As String = "", Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As MessageBoxIcon = MessageBoxIcon.None, Optional defaultButton As MessageBoxDefaultButton = MessageBoxDefaultButton.Button1) As DialogResult
+            Return MessageBox.Show(owner, text, caption, buttons, icon, defaultButton)
+        End Function
+        Public Shared Function Show(lookAndFeel As UserLookAndFeel, text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon) As DialogResult
+            Return MessageBox.Show(text, caption, buttons, icon)
+        End Function
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraSplashScreen
+    ''' <summary>A splash form; commands sent to it arrive in ProcessCommand.</summary>
+    Public Class SplashScreen
+        Inherits XtraEditors.XtraForm
+        Public Sub New()
+            FormBorderStyle = FormBorderStyle.None
+            StartPosition = FormStartPosition.CenterScreen
+            ShowInTaskbar = False
+        End Sub
+
+        Public Overridable Sub ProcessCommand(cmd As [Enum], arg As Object)
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraEditors
+    Public Enum WaitAnimationOptions
+        [Default]
+        Panel
+        Indicator
+    End Enum
+End Namespace

@@ -1,0 +1,1272 @@
+' Stand-in for the DevExpress.XtraEditors editors: each holds an EditValue, shows it formatted by its Properties,
+' takes typed text back (masks decide what is accepted), raises EditValueChanging/EditValueChanged and validates.
+' The text, check box or picture is a System.Windows.Forms control inside the editor.
+Imports DevExpress.Utils
+Imports DevExpress.Data
+Imports DevExpress.LookAndFeel
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.XtraEditors.Mask
+Imports DevExpress.XtraEditors.Repository
+
+Namespace DevExpress.XtraEditors
+    ''' <summary>An editor: holds EditValue, applies its Properties, hands the inner control's keys and mouse on.</summary>
+    Public Class BaseEdit
+        Inherits Control
+
+        Private Shared ReadOnly ErrorMarks As New ErrorProvider With {.BlinkStyle = ErrorBlinkStyle.NeverBlink}
+        Protected Friend ReadOnly Item As RepositoryItem
+        Private _value As Object
+        Private _errorText As String = ""
+        Private _styleController As IStyleController
+        Protected Inner As Control
+        Public Event EditValueChanged As EventHandler
+        Public Event EditValueChanging As ChangingEventHandler
+        Public Event Modified As EventHandler
+        Public Property IsModified As Boolean
+        Public Property EnterMoveNextControl As Boolean
+        Public Property MenuManager As Object
+        Public Property ToolTip As String
+        Public Property ToolTipTitle As String
+        Public Property SuperTip As SuperToolTip
+        Public Property ToolTipController As ToolTipController
+
+        Public Sub New()
+            Item = CreateProperties()
+            Item.OwnerEdit = Me
+            SetStyle(ControlStyles.Selectable, True)
+        End Sub
+
+        Protected Overridable Function CreateProperties() As RepositoryItem
+            Return New RepositoryItem
+        End Function
+
+        Protected Overrides ReadOnly Property DefaultSize As Size
+            Get
+                Return New Size(100, 20)
+            End Get
+        End Property
+
+        Public ReadOnly Property Properties As RepositoryItem
+            Get
+                Return Item
+            End Get
+        End Property
+
+        Public ReadOnly Property LookAndFeel As UserLookAndFeel
+            Get
+                Return Item.LookAndFeel
+            End Get
+        End Property
+
+        Public Property [ReadOnly] As Boolean
+            Get
+                Return Item.ReadOnly
+            End Get
+            Set(value As Boolean)
+                Item.ReadOnly = value
+            End Set
+        End Property
+
+        Public Property ToolTipIconType As ToolTipIconType
+        Public Property ShowToolTips As Boolean = True
+        Public Property ErrorIconAlignment As ErrorIconAlignment
+
+        ''' <summary>Puts the inner control in the editor and hands its events on as the editor's own.</summary>
+        Protected Sub Host(c As Control)
+            Inner = c
+            c.Dock = DockStyle.Fill
+            Controls.Add(c)
+            MyBase.TabStop = False
+            AddHandler c.KeyDown, Sub(s, e) OnKeyDown(e)
+            AddHandler c.KeyPress, Sub(s, e) OnKeyPress(e)
+            AddHandler c.KeyUp, Sub(s, e) OnKeyUp(e)
+            AddHandler c.Click, Sub(s, e) OnClick(e)
+            AddHandler c.DoubleClick, Sub(s, e) OnDoubleClick(e)
+            AddHandler c.MouseDown, Sub(s, e) OnMouseDown(e)
+            AddHandler c.MouseUp, Sub(s, e) OnMouseUp(e)
+        End Sub
+
+        Public Overridable Property EditValue As Object
+            Get
+                Return _value
+            End Get
+            Set(value As Object)
+                ChangeEditValue(value, True)
+            End Set
+        End Property
+
+
+        ''' <summary>Changes the value unless an EditValueChanging handler cancels; shows it when asked.</summary>
+        Protected Function ChangeEditValue(value As Object, show As Boolean) As Boolean
+            If Object.Equals(_value, value) Then
+                If show Then UpdateDisplay()
+                Return True
+            End If
+            Dim e As New ChangingEventArgs(_value, value)
+            RaiseEvent EditValueChanging(Me, e)
+            Item.RaiseEditValueChanging(Me, e)
+            If e.Cancel Then
+                UpdateDisplay()
+                Return False
+            End If
+            _value = e.NewValue
+            If show OrElse Not Object.Equals(e.NewValue, value) Then UpdateDisplay()
+            IsModified = True
+            OnEditValueChanged()
+            Return True
+        End Function
+
+        Protected Overridable Sub OnEditValueChanged()
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            Item.RaiseEditValueChanged(Me, EventArgs.Empty)
+            RaiseEvent Modified(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>Shows the current value in the inner control.</summary>
+        Protected Overridable Sub UpdateDisplay()
+        End Sub
+
+        ''' <summary>The Properties changed: show them.</summary>
+        Protected Friend Overridable Sub OnPropertiesChanged()
+            Dim look = If(_styleController?.Appearance, Nothing)
+            look?.ApplyTo(Me)
+            If Inner IsNot Nothing Then look?.ApplyTo(Inner)
+            Item.Appearance.ApplyTo(Me)
+            If Inner IsNot Nothing Then Item.Appearance.ApplyTo(Inner)
+            UpdateDisplay()
+        End Sub
+
+        Public Property StyleController As IStyleController
+            Get
+                Return _styleController
+            End Get
+            Set(value As IStyleController)
+                _styleController = value
+                OnPropertiesChanged()
+            End Set
+        End Property
+
+        Public Overridable ReadOnly Property EditorTypeName As String
+            Get
+                Return [GetType]().Name
+            End Get
+        End Property
+
+        ''' <summary>True while the editor or its inner control has the focus.</summary>
+        Public Shadows ReadOnly Property Focused As Boolean
+            Get
+                Return ContainsFocus
+            End Get
+        End Property
+
+        ''' <summary>Tab stops are the inner control's; the editor itself only hands the focus on.</summary>
+        Public Shadows Property TabStop As Boolean
+            Get
+                Return If(Inner Is Nothing, MyBase.TabStop, Inner.TabStop)
+            End Get
+            Set(value As Boolean)
+                If Inner Is Nothing Then MyBase.TabStop = value Else Inner.TabStop = value
+            End Set
+        End Property
+
+        Public Property ErrorText As String
+            Get
+                Return _errorText
+            End Get
+            Set(value As String)
+                _errorText = If(value, "")
+                ErrorMarks.SetError(Me, _errorText)
+            End Set
+        End Property
+
+
+        ''' <summary>Runs the Validating handlers; false when one cancels.</summary>
+        Public Overridable Function DoValidate() As Boolean
+            Dim e As New CancelEventArgs
+            OnValidating(e)
+            If Not e.Cancel Then OnValidated(EventArgs.Empty)
+            Return Not e.Cancel
+        End Function
+
+        Public Overridable Sub Reset()
+            EditValue = Nothing
+        End Sub
+
+        Public Overridable Sub SelectAll()
+        End Sub
+
+        Protected Overrides Sub OnValidating(e As CancelEventArgs)
+            CommitText()
+            MyBase.OnValidating(e)
+            Item.RaiseValidating(Me, e)
+        End Sub
+
+        ''' <summary>Takes typed text into the value (editors that do so only on leaving).</summary>
+        Protected Overridable Sub CommitText()
+        End Sub
+
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            MyBase.OnGotFocus(e)
+            If Inner IsNot Nothing AndAlso Inner.CanFocus Then Inner.Focus()
+        End Sub
+
+        Protected Overrides Sub OnEnter(e As EventArgs)
+            MyBase.OnEnter(e)
+            Item.RaiseEnter(Me, e)
+            If Inner IsNot Nothing Then Item.AppearanceFocused.ApplyTo(Inner)
+        End Sub
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            MyBase.OnLeave(e)
+            Item.RaiseLeave(Me, e)
+            OnPropertiesChanged()
+            If Inner IsNot Nothing AndAlso Item.AppearanceFocused.Options.UseBackColor AndAlso Not Item.Appearance.Options.UseBackColor Then Inner.BackColor = SystemColors.Window
+        End Sub
+
+        Protected Overrides Sub OnClick(e As EventArgs)
+            MyBase.OnClick(e)
+            Item.RaiseClick(Me, e)
+        End Sub
+
+        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            MyBase.OnKeyPress(e)
+            Item.RaiseKeyPress(Me, e)
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            Item.RaiseKeyDown(Me, e)
+            If Not e.Handled AndAlso e.KeyCode = Keys.Enter AndAlso EnterMoveNextControl AndAlso Parent IsNot Nothing Then
+                Parent.SelectNextControl(Me, True, True, True, True)
+                e.Handled = True
+            End If
+        End Sub
+
+        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+            MyBase.OnEnabledChanged(e)
+            If Not Enabled AndAlso Inner IsNot Nothing Then Item.AppearanceDisabled.ApplyTo(Inner)
+        End Sub
+    End Class
+
+    ''' <summary>A one-line text editor on a TextBox.</summary>
+    Public Class TextEdit
+        Inherits BaseEdit
+        Private _showing As Boolean
+
+        Public Sub New()
+            Dim box As New TextBoxMaskBox With {.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+            MaskBox = box
+            Host(box)
+            AddHandler box.TextChanged, AddressOf BoxTextChanged
+            AddHandler box.KeyPress, AddressOf BoxKeyPress
+            AddHandler box.KeyDown, AddressOf BoxKeyDown
+            AddHandler box.Validating, Sub(s, e) If Not Properties.Mask.Accepts(box.Text, True) Then e.Cancel = Not InvalidValueAccepted(box.Text)
+            AddHandler box.Enter, Sub() UpdateDisplay()
+            AddHandler box.Leave, Sub() UpdateDisplay()
+            OnPropertiesChanged()
+        End Sub
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemTextEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemTextEdit
+            Get
+                Return DirectCast(Item, RepositoryItemTextEdit)
+            End Get
+        End Property
+
+        Public ReadOnly Property MaskBox As TextBoxMaskBox
+        Public Event InvalidValue As InvalidValueExceptionEventHandler
+
+        ''' <summary>Text the mask refuses: InvalidValue handlers decide; by default the error shows and the focus stays.</summary>
+        Private Function InvalidValueAccepted(text As String) As Boolean
+            Dim e As New InvalidValueExceptionEventArgs("Invalid value", text)
+            RaiseEvent InvalidValue(Me, e)
+            If e.ExceptionMode = ExceptionMode.DisplayError Then ErrorText = e.ErrorText
+            Return e.ExceptionMode = ExceptionMode.Ignore OrElse e.ExceptionMode = ExceptionMode.NoAction
+        End Function
+
+        Public Overrides Property Text As String
+            Get
+                Return MaskBox.Text
+            End Get
+            Set(value As String)
+                MaskBox.Text = value
+            End Set
+        End Property
+
+        ''' <summary>When typing changes the value at once (popup editors take text on leaving).</summary>
+        Protected Overridable ReadOnly Property TakesTextWhileTyping As Boolean
+            Get
+                Return True
+            End Get
+        End Property
+
+        Private Sub BoxTextChanged(sender As Object, e As EventArgs)
+            If Not _showing AndAlso TakesTextWhileTyping Then ChangeEditValue(ParseText(MaskBox.Text), False)
+            OnTextChanged(e)
+        End Sub
+
+        Private Sub BoxKeyPress(sender As Object, e As KeyPressEventArgs)
+            If e.Handled OrElse Char.IsControl(e.KeyChar) Then Return
+            Dim t = MaskBox.Text.Remove(MaskBox.SelectionStart, MaskBox.SelectionLength).Insert(MaskBox.SelectionStart, e.KeyChar)
+            If Not Properties.Mask.Accepts(t, False) Then e.Handled = True
+        End Sub
+
+        Private Sub BoxKeyDown(sender As Object, e As KeyEventArgs)
+            If e.KeyCode = Keys.Enter AndAlso Properties.ValidateOnEnterKey AndAlso Not e.Handled Then DoValidate()
+        End Sub
+
+        ''' <summary>The value that typed text stands for.</summary>
+        Protected Overridable Function ParseText(text As String) As Object
+            Select Case Properties.Mask.MaskType
+                Case MaskType.Numeric
+                    Dim d As Decimal
+                    If Decimal.TryParse(text, d) Then Return d
+                    Return Nothing
+                Case MaskType.DateTime, MaskType.DateTimeAdvancingCaret
+                    Dim d As Date
+                    If Date.TryParseExact(text, Properties.Mask.EditMask, Nothing, Globalization.DateTimeStyles.None, d) OrElse Date.TryParse(text, d) Then Return d
+                    Return Nothing
+            End Select
+            If TypeOf EditValue Is Decimal OrElse TypeOf EditValue Is Double OrElse TypeOf EditValue Is Integer Then
+                Dim d As Decimal
+                If Decimal.TryParse(text, d) Then Return Convert.ChangeType(d, EditValue.GetType())
+            End If
+            Return text
+        End Function
+
+        Protected Overrides Sub CommitText()
+            If Not TakesTextWhileTyping Then ChangeEditValue(ParseText(MaskBox.Text), True)
+        End Sub
+
+        ''' <summary>Shows the value: edit format while focused, display format otherwise.</summary>
+        Protected Overrides Sub UpdateDisplay()
+            If MaskBox Is Nothing Then Return
+            Dim shown As String
+            If MaskBox.Focused AndAlso Not String.IsNullOrEmpty(Properties.EditFormat.FormatString) Then
+                shown = Properties.EditFormat.GetDisplayText(EditValue)
+            ElseIf MaskBox.Focused AndAlso (EditValue Is Nothing OrElse TypeOf EditValue Is DBNull) Then
+                shown = ""
+            Else
+                shown = DisplayText(EditValue)
+            End If
+            If shown <> MaskBox.Text Then
+                _showing = True
+                Dim at = MaskBox.SelectionStart
+                MaskBox.Text = shown
+                MaskBox.SelectionStart = Math.Min(at, shown.Length)
+                _showing = False
+            End If
+        End Sub
+
+        Protected Overridable Function DisplayText(value As Object) As String
+            Return Properties.GetDisplayText(value)
+        End Function
+
+        Protected Friend Overrides Sub OnPropertiesChanged()
+            If MaskBox Is Nothing Then Return
+            Dim p = Properties
+            MaskBox.MaxLength = If(p.MaxLength > 0, p.MaxLength, 32767)
+            MaskBox.CharacterCasing = p.CharacterCasing
+            MaskBox.PasswordChar = p.PasswordChar
+            MaskBox.UseSystemPasswordChar = p.UseSystemPasswordChar
+            MaskBox.ReadOnly = p.ReadOnly
+            MaskBox.BorderStyle = If(p.BorderStyle = BorderStyles.NoBorder, System.Windows.Forms.BorderStyle.None, System.Windows.Forms.BorderStyle.FixedSingle)
+            MaskBox.TextAlign = If(p.Appearance.TextOptions.HAlignment = HorzAlignment.Far, HorizontalAlignment.Right, If(p.Appearance.TextOptions.HAlignment = HorzAlignment.Center, HorizontalAlignment.Center, HorizontalAlignment.Left))
+            MyBase.OnPropertiesChanged()
+        End Sub
+
+        Public Overrides Sub SelectAll()
+            MaskBox.SelectAll()
+        End Sub
+
+        Public Sub DeselectAll()
+            MaskBox.DeselectAll()
+        End Sub
+
+        Public Overloads Sub [Select](start As Integer, length As Integer)
+            MaskBox.Select(start, length)
+        End Sub
+
+        Public Property SelectionStart As Integer
+            Get
+                Return MaskBox.SelectionStart
+            End Get
+            Set(value As Integer)
+                MaskBox.SelectionStart = value
+            End Set
+        End Property
+
+        Public Property SelectionLength As Integer
+            Get
+                Return MaskBox.SelectionLength
+            End Get
+            Set(value As Integer)
+                MaskBox.SelectionLength = value
+            End Set
+        End Property
+
+        Public Property SelectedText As String
+            Get
+                Return MaskBox.SelectedText
+            End Get
+            Set(value As String)
+                MaskBox.SelectedText = value
+            End Set
+        End Property
+
+        Public Sub Copy()
+            MaskBox.Copy()
+        End Sub
+
+        Public Sub Paste()
+            MaskBox.Paste()
+        End Sub
+
+        Public Sub Cut()
+            MaskBox.Cut()
+        End Sub
+
+        Public Sub ScrollToCaret()
+            MaskBox.ScrollToCaret()
+        End Sub
+    End Class
+
+    ''' <summary>The text box inside a text editor.</summary>
+    Public Class TextBoxMaskBox
+        Inherits TextBox
+        Public ReadOnly Property OwnerEdit As TextEdit
+            Get
+                Return TryCast(Parent, TextEdit)
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>A multi-line text editor.</summary>
+    Public Class MemoEdit
+        Inherits TextEdit
+        Public Sub New()
+            MaskBox.Multiline = True
+            MaskBox.AcceptsReturn = True
+            MaskBox.ScrollBars = ScrollBars.Vertical
+        End Sub
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemMemoEdit
+        End Function
+        Public Shadows ReadOnly Property Properties As RepositoryItemMemoEdit
+            Get
+                Return DirectCast(Item, RepositoryItemMemoEdit)
+            End Get
+        End Property
+        Public Property Lines As String()
+            Get
+                Return MaskBox.Lines
+            End Get
+            Set(value As String())
+                MaskBox.Lines = value
+            End Set
+        End Property
+        Protected Overrides ReadOnly Property DefaultSize As Size
+            Get
+                Return New Size(100, 96)
+            End Get
+        End Property
+        Protected Friend Overrides Sub OnPropertiesChanged()
+            MyBase.OnPropertiesChanged()
+            If MaskBox Is Nothing Then Return
+            MaskBox.ScrollBars = Properties.ScrollBars
+            MaskBox.WordWrap = Properties.WordWrap
+            MaskBox.AcceptsTab = Properties.AcceptsTab
+        End Sub
+    End Class
+
+    ''' <summary>A text editor with buttons beside it; a click raises ButtonClick.</summary>
+    Public Class ButtonEdit
+        Inherits TextEdit
+        Private ReadOnly _strip As New FlowLayoutPanel With {.Dock = DockStyle.Right, .AutoSize = True, .WrapContents = False, .Margin = Padding.Empty, .Padding = Padding.Empty}
+        Public Event ButtonClick As ButtonPressedEventHandler
+        Public Event ButtonPressed As ButtonPressedEventHandler
+
+        Public Sub New()
+            Controls.Add(_strip)
+            _strip.SendToBack()
+            OnPropertiesChanged()
+        End Sub
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemButtonEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemButtonEdit
+            Get
+                Return DirectCast(Item, RepositoryItemButtonEdit)
+            End Get
+        End Property
+
+        ''' <summary>Raises the click events of <paramref name="button"/> as a mouse click on it would.</summary>
+        Public Sub PerformClick(button As EditorButton)
+            Dim e As New ButtonPressedEventArgs(button)
+            RaiseEvent ButtonPressed(Me, e)
+            RaiseEvent ButtonClick(Me, e)
+            Properties.RaiseButtonClick(Me, e)
+            OnButtonClick(e)
+        End Sub
+
+        Protected Overridable Sub OnButtonClick(e As ButtonPressedEventArgs)
+        End Sub
+
+        Protected Friend Overrides Sub OnPropertiesChanged()
+            MyBase.OnPropertiesChanged()
+            If _strip Is Nothing OrElse MaskBox Is Nothing Then Return
+            MaskBox.ReadOnly = Properties.ReadOnly OrElse Properties.TextEditStyle = TextEditStyles.DisableTextEditor
+            MaskBox.Visible = Properties.TextEditStyle <> TextEditStyles.HideTextEditor
+            _strip.Controls.Clear()
+            For Each b In Properties.Buttons
+                If Not b.Visible Then Continue For
+                Dim eb = b
+                Dim btn As New Button With {.Text = b.DisplayText(), .Image = b.Image, .Enabled = b.Enabled AndAlso Not Properties.ReadOnly,
+                    .Width = If(b.Width > 0, b.Width, 20), .Height = Height, .Margin = Padding.Empty, .FlatStyle = FlatStyle.Flat, .TabStop = False}
+                AddHandler btn.Click, Sub() PerformClick(eb)
+                _strip.Controls.Add(btn)
+            Next
+        End Sub
+    End Class
+
+    ''' <summary>A button editor whose drop-down button opens a popup under it.</summary>
+    Public Class PopupBaseEdit
+        Inherits ButtonEdit
+        Private _drop As ToolStripDropDown
+        Public Event QueryPopUp As CancelEventHandler
+        Public Event Popup As EventHandler
+        Public Event CloseUp As CloseUpEventHandler
+        Public Event Closed As ClosedEventHandler
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemPopupBase
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemPopupBase
+            Get
+                Return DirectCast(Item, RepositoryItemPopupBase)
+            End Get
+        End Property
+
+        Protected Overrides ReadOnly Property TakesTextWhileTyping As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
+        Public Sub New()
+            AddHandler MaskBox.MouseDown, Sub() If Properties.TextEditStyle = TextEditStyles.DisableTextEditor AndAlso Not IsPopupOpen Then ShowPopup()
+            AddHandler MaskBox.KeyDown, Sub(s, e) If e.KeyCode = Keys.F4 OrElse (e.Alt AndAlso e.KeyCode = Keys.Down) Then ShowPopup()
+        End Sub
+
+        Protected Overrides Sub OnButtonClick(e As ButtonPressedEventArgs)
+            Select Case e.Button.Kind
+                Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down
+                    If IsPopupOpen Then ClosePopup() Else ShowPopup()
+            End Select
+        End Sub
+
+        Public ReadOnly Property IsPopupOpen As Boolean
+            Get
+                Return _drop IsNot Nothing AndAlso _drop.Visible
+            End Get
+        End Property
+
+        ''' <summary>The control the popup shows; Nothing for no popup.</summary>
+        Protected Overridable Function CreatePopupControl() As Control
+            Return Nothing
+        End Function
+
+        Public Overridable Sub ShowPopup()
+            If Properties.ReadOnly OrElse Not Enabled Then Return
+            Dim e As New CancelEventArgs
+            RaiseEvent QueryPopUp(Me, e)
+            If e.Cancel OrElse Not Properties.RaiseQueryPopUp(Me) Then Return
+            Dim content = CreatePopupControl()
+            If content Is Nothing Then Return
+            _drop = New ToolStripDropDown With {.AutoSize = True, .Padding = Padding.Empty}
+            Dim host As New ToolStripControlHost(content) With {.Margin = Padding.Empty, .Padding = Padding.Empty, .AutoSize = False, .Size = content.Size}
+            _drop.Items.Add(host)
+            RaisePopupEvents()
+            If IsHandleCreated Then _drop.Show(Me, New Point(0, Height))
+        End Sub
+
+        Protected Sub RaisePopupEvents()
+            RaiseEvent Popup(Me, EventArgs.Empty)
+            Properties.RaisePopup(Me)
+        End Sub
+
+        Protected Sub RaiseClosed(mode As PopupCloseMode)
+            RaiseEvent Closed(Me, New ClosedEventArgs(mode))
+        End Sub
+
+        ''' <summary>Closes the popup; <paramref name="value"/> becomes the value when accepted.</summary>
+        Protected Sub ClosePopup(value As Object, accept As Boolean)
+            Dim e As New CloseUpEventArgs(value, accept)
+            RaiseEvent CloseUp(Me, e)
+            Properties.RaiseCloseUp(Me, e)
+            If _drop IsNot Nothing Then _drop.Close() : _drop = Nothing
+            If e.AcceptValue Then ChangeEditValue(e.Value, True)
+            RaiseClosed(If(accept, PopupCloseMode.Normal, PopupCloseMode.Cancel))
+        End Sub
+
+        Public Sub ClosePopup()
+            If _drop IsNot Nothing Then _drop.Close() : _drop = Nothing
+        End Sub
+
+        Public Sub CancelPopup()
+            ClosePopup()
+        End Sub
+    End Class
+
+    ''' <summary>A date editor; its popup is a month calendar.</summary>
+    Public Class DateEdit
+        Inherits PopupBaseEdit
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemDateEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemDateEdit
+            Get
+                Return DirectCast(Item, RepositoryItemDateEdit)
+            End Get
+        End Property
+
+        Public Property DateTime As Date
+            Get
+                Dim v = EditValue
+                If TypeOf v Is Date Then Return CDate(v)
+                Dim d As Date
+                If v IsNot Nothing AndAlso Date.TryParse(Convert.ToString(v), d) Then Return d
+                Return Date.MinValue
+            End Get
+            Set(value As Date)
+                EditValue = value
+            End Set
+        End Property
+
+        Protected Overrides Function ParseText(text As String) As Object
+            If String.IsNullOrWhiteSpace(text) Then Return Nothing
+            Dim d As Date
+            Dim fmt = Properties.EditFormat.FormatString
+            If (fmt.Length > 1 AndAlso Date.TryParseExact(text, fmt, Nothing, Globalization.DateTimeStyles.None, d)) OrElse Date.TryParse(text, d) Then Return d
+            Return EditValue
+        End Function
+
+        Protected Overrides Function CreatePopupControl() As Control
+            Dim cal As New MonthCalendar With {.MaxSelectionCount = 1}
+            If DateTime <> Date.MinValue Then cal.SetDate(DateTime)
+            AddHandler cal.DateSelected, Sub(s, e) ClosePopup(e.Start.Date, True)
+            Return cal
+        End Function
+    End Class
+
+    ''' <summary>A text editor with a drop-down list of Properties.Items.</summary>
+    Public Class ComboBoxEdit
+        Inherits PopupBaseEdit
+        Private _lastIndex As Integer = -1
+        Public Event SelectedIndexChanged As EventHandler
+        Public Event SelectedValueChanged As EventHandler
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemComboBox
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemComboBox
+            Get
+                Return DirectCast(Item, RepositoryItemComboBox)
+            End Get
+        End Property
+
+        Protected Overrides ReadOnly Property TakesTextWhileTyping As Boolean
+            Get
+                Return Properties.TextEditStyle = TextEditStyles.Standard
+            End Get
+        End Property
+
+        Protected Overrides Function ParseText(text As String) As Object
+            For Each it In Properties.Items
+                If String.Equals(Convert.ToString(it), text) Then Return it
+            Next
+            Return text
+        End Function
+
+        Public Property SelectedIndex As Integer
+            Get
+                Return IndexOf(EditValue)
+            End Get
+            Set(value As Integer)
+                EditValue = If(value >= 0 AndAlso value < Properties.Items.Count, Properties.Items(value), Nothing)
+            End Set
+        End Property
+
+        Public Property SelectedItem As Object
+            Get
+                Dim i = SelectedIndex
+                Return If(i >= 0, Properties.Items(i), Nothing)
+            End Get
+            Set(value As Object)
+                EditValue = value
+            End Set
+        End Property
+
+        Private Function IndexOf(value As Object) As Integer
+            For i = 0 To Properties.Items.Count - 1
+                If ListSource.SameValue(Properties.Items(i), value) Then Return i
+                Dim ic = TryCast(Properties.Items(i), ImageComboBoxItem)
+                If ic IsNot Nothing AndAlso ListSource.SameValue(ic.Value, value) Then Return i
+            Next
+            Return -1
+        End Function
+
+        Protected Overrides Sub OnEditValueChanged()
+            MyBase.OnEditValueChanged()
+            Dim i = SelectedIndex
+            If i <> _lastIndex Then
+                _lastIndex = i
+                RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
+                RaiseEvent SelectedValueChanged(Me, EventArgs.Empty)
+                Properties.RaiseSelectedIndexChanged(Me)
+            End If
+        End Sub
+
+        Protected Overrides Function CreatePopupControl() As Control
+            Dim list As New ListBox With {.Width = Math.Max(Width, 80), .IntegralHeight = False, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+            For Each it In Properties.Items
+                list.Items.Add(it)
+            Next
+            list.Height = Math.Min(Math.Max(1, Properties.Items.Count), Properties.DropDownRows) * list.ItemHeight + 4
+            list.SelectedIndex = SelectedIndex
+            AddHandler list.Click, Sub() If list.SelectedIndex >= 0 Then ClosePopup(list.SelectedItem, True)
+            AddHandler list.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter AndAlso list.SelectedIndex >= 0 Then ClosePopup(list.SelectedItem, True)
+            Return list
+        End Function
+    End Class
+
+    Public Class ImageComboBoxEdit
+        Inherits ComboBoxEdit
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemImageComboBox
+        End Function
+        Public Shadows ReadOnly Property Properties As RepositoryItemImageComboBox
+            Get
+                Return DirectCast(Item, RepositoryItemImageComboBox)
+            End Get
+        End Property
+        Protected Overrides Function ParseText(text As String) As Object
+            For Each o In Properties.Items
+                Dim it = TryCast(o, ImageComboBoxItem)
+                If it IsNot Nothing AndAlso it.Description = text Then Return it.Value
+            Next
+            Return EditValue
+        End Function
+    End Class
+
+    ''' <summary>A look-up: shows the display member of the row whose value member is EditValue; the popup lists the rows.</summary>
+    Public Class LookUpEditBase
+        Inherits PopupBaseEdit
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemLookUpEditBase
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemLookUpEditBase
+            Get
+                Return DirectCast(Item, RepositoryItemLookUpEditBase)
+            End Get
+        End Property
+
+        Protected Overrides Function ParseText(text As String) As Object
+            If String.IsNullOrEmpty(text) Then Return Nothing
+            Dim key = Properties.GetKeyValueByDisplayText(text)
+            If key IsNot Nothing Then Return key
+            Dim e = Properties.RaiseProcessNewValue(Me, text)
+            If e.Handled Then Return Properties.GetKeyValueByDisplayText(Convert.ToString(e.DisplayValue))
+            Return EditValue
+        End Function
+
+        ''' <summary>The data row of the current value.</summary>
+        Public Function GetSelectedDataRow() As Object
+            Return Properties.GetRowByKeyValue(EditValue)
+        End Function
+
+        Public Function GetColumnValue(fieldName As String) As Object
+            Return ListSource.GetValue(GetSelectedDataRow(), fieldName)
+        End Function
+
+        Public Property ItemIndex As Integer
+            Get
+                Dim rows = Properties.GetRows()
+                Dim r = GetSelectedDataRow()
+                Return If(rows Is Nothing OrElse r Is Nothing, -1, rows.IndexOf(r))
+            End Get
+            Set(value As Integer)
+                Dim rows = Properties.GetRows()
+                If rows Is Nothing OrElse value < 0 OrElse value >= rows.Count Then
+                    EditValue = Nothing
+                Else
+                    EditValue = Properties.GetPropertyValue(rows(value), Properties.KeyMember)
+                End If
+            End Set
+        End Property
+
+        Public Sub RefreshEditValue()
+            ChangeEditValue(EditValue, True)
+        End Sub
+
+        ''' <summary>The visible columns of the popup list (all fields when none are named).</summary>
+        Protected Overridable Function PopupColumns() As List(Of Tuple(Of String, String))
+            Return New List(Of Tuple(Of String, String)) From {Tuple.Create(Properties.ShownMember, Properties.ShownMember)}
+        End Function
+
+        Protected Overrides Function CreatePopupControl() As Control
+            Dim rows = Properties.GetRows()
+            If rows Is Nothing Then Return Nothing
+            Dim grid As New DataGridView With {.ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False,
+                .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False, .AutoGenerateColumns = False,
+                .ColumnHeadersVisible = Properties.ShowHeader, .Width = Math.Max(Width, Properties.PopupWidth), .Height = 22 * (Math.Min(rows.Count, Properties.DropDownRows) + 1) + 4}
+            For Each c In PopupColumns()
+                grid.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = c.Item1, .HeaderText = c.Item2, .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill})
+            Next
+            grid.DataSource = rows
+            Dim pick = Sub()
+                           If grid.CurrentRow IsNot Nothing Then ClosePopup(Properties.GetPropertyValue(rows(grid.CurrentRow.Index), Properties.KeyMember), True)
+                       End Sub
+            AddHandler grid.CellClick, Sub(s, e) If e.RowIndex >= 0 Then pick()
+            AddHandler grid.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then pick() : e.Handled = True
+            Return grid
+        End Function
+    End Class
+
+    Public Class LookUpEdit
+        Inherits LookUpEditBase
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemLookUpEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemLookUpEdit
+            Get
+                Return DirectCast(Item, RepositoryItemLookUpEdit)
+            End Get
+        End Property
+
+        Protected Overrides Function PopupColumns() As List(Of Tuple(Of String, String))
+            Dim cols = Properties.Columns.Where(Function(c) c.Visible).Select(Function(c) Tuple.Create(c.FieldName, c.Caption)).ToList()
+            Return If(cols.Count > 0, cols, MyBase.PopupColumns())
+        End Function
+    End Class
+
+    ''' <summary>A drop-down list of check boxes; EditValue is the checked values joined by SeparatorChar.</summary>
+    Public Class CheckedComboBoxEdit
+        Inherits PopupContainerEdit
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemCheckedComboBoxEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemCheckedComboBoxEdit
+            Get
+                Return DirectCast(Item, RepositoryItemCheckedComboBoxEdit)
+            End Get
+        End Property
+
+        Protected Overrides ReadOnly Property TakesTextWhileTyping As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
+        Private Function Joined() As String
+            Return String.Join(Properties.SeparatorChar & " ", Properties.Items.Where(Function(i) i.Checked).Select(Function(i) Convert.ToString(i.Value)))
+        End Function
+
+        ''' <summary>Checks the items whose values the text names.</summary>
+        Private Sub CheckFrom(value As Object)
+            Dim names = Convert.ToString(value).Split(Properties.SeparatorChar).Select(Function(s) s.Trim()).ToList()
+            For Each it In Properties.Items
+                it.Checked = names.Contains(Convert.ToString(it.Value).Trim())
+            Next
+        End Sub
+
+        Public Overrides Property EditValue As Object
+            Get
+                Return MyBase.EditValue
+            End Get
+            Set(value As Object)
+                CheckFrom(value)
+                MyBase.EditValue = If(value Is Nothing OrElse TypeOf value Is DBNull, value, Joined())
+            End Set
+        End Property
+
+        Protected Overrides Function ParseText(text As String) As Object
+            CheckFrom(text)
+            Return Joined()
+        End Function
+
+        Protected Overrides Function DisplayText(value As Object) As String
+            Return String.Join(Properties.SeparatorChar & " ", Properties.Items.Where(Function(i) i.Checked).Select(Function(i) i.ToString()))
+        End Function
+
+        ''' <summary>Checks the items the value names and makes it the value.</summary>
+        Public Sub SetEditValue(value As Object)
+            EditValue = value
+        End Sub
+
+        Public Sub CheckAll()
+            SetAll(True)
+        End Sub
+
+        Public Sub UnCheckAll()
+            SetAll(False)
+        End Sub
+
+        Private Sub SetAll(state As Boolean)
+            For Each it In Properties.Items
+                it.Checked = state
+            Next
+            ChangeEditValue(Joined(), True)
+        End Sub
+
+        Public Sub RefreshEditValue()
+            ChangeEditValue(Joined(), True)
+        End Sub
+
+        Protected Overrides Function CreatePopupControl() As Control
+            Dim list As New CheckedListBox With {.CheckOnClick = True, .Width = Math.Max(Width, 120), .IntegralHeight = False}
+            For Each it In Properties.Items
+                list.Items.Add(it, it.Checked)
+            Next
+            list.Height = Math.Min(Math.Max(1, Properties.Items.Count), Properties.DropDownRows) * list.ItemHeight + 8
+            AddHandler list.ItemCheck, Sub(s, e)
+                                           Properties.Items(e.Index).Checked = (e.NewValue = CheckState.Checked)
+                                           BeginInvoke(New Action(Sub() ChangeEditValue(Joined(), True)))
+                                       End Sub
+            Return list
+        End Function
+    End Class
+
+    ''' <summary>A check box editor; EditValue is Properties.ValueChecked or ValueUnchecked.</summary>
+    Public Class CheckEdit
+        Inherits BaseEdit
+        Private ReadOnly _box As New CheckBox With {.AutoSize = False}
+        Private _syncing As Boolean
+        Public Event CheckedChanged As EventHandler
+        Public Event CheckStateChanged As EventHandler
+
+        Public Sub New()
+            Host(_box)
+            AddHandler _box.CheckStateChanged, AddressOf BoxChanged
+            MyBase.EditValue = Properties.ValueUnchecked
+        End Sub
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemCheckEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemCheckEdit
+            Get
+                Return DirectCast(Item, RepositoryItemCheckEdit)
+            End Get
+        End Property
+
+        Private Sub BoxChanged(sender As Object, e As EventArgs)
+            If _syncing Then Return
+            If Not ChangeEditValue(If(_box.CheckState = CheckState.Checked, Properties.ValueChecked, If(_box.CheckState = CheckState.Indeterminate, Properties.ValueGrayed, Properties.ValueUnchecked)), False) Then UpdateDisplay()
+        End Sub
+
+        Protected Overrides Sub OnEditValueChanged()
+            MyBase.OnEditValueChanged()
+            RaiseEvent CheckedChanged(Me, EventArgs.Empty)
+            RaiseEvent CheckStateChanged(Me, EventArgs.Empty)
+            Properties.RaiseCheckedChanged(Me)
+        End Sub
+
+        Protected Overrides Sub UpdateDisplay()
+            _syncing = True
+            _box.CheckState = CheckState
+            _syncing = False
+        End Sub
+
+        Public Property Checked As Boolean
+            Get
+                Return ListSource.SameValue(EditValue, Properties.ValueChecked) OrElse (TypeOf EditValue Is Boolean AndAlso CBool(EditValue) AndAlso TypeOf Properties.ValueChecked Is Boolean)
+            End Get
+            Set(value As Boolean)
+                EditValue = If(value, Properties.ValueChecked, Properties.ValueUnchecked)
+            End Set
+        End Property
+
+        Public Property CheckState As CheckState
+            Get
+                If Checked Then Return CheckState.Checked
+                If Properties.AllowGrayed AndAlso ListSource.SameValue(EditValue, Properties.ValueGrayed) Then Return CheckState.Indeterminate
+                Return CheckState.Unchecked
+            End Get
+            Set(value As CheckState)
+                EditValue = If(value = CheckState.Checked, Properties.ValueChecked, If(value = CheckState.Indeterminate, Properties.ValueGrayed, Properties.ValueUnchecked))
+            End Set
+        End Property
+
+        Public Overrides Property Text As String
+            Get
+                Return Properties.Caption
+            End Get
+            Set(value As String)
+                Properties.Caption = value
+            End Set
+        End Property
+
+        Protected Friend Overrides Sub OnPropertiesChanged()
+            _box.Text = Properties.Caption
+            _box.Enabled = Not Properties.ReadOnly
+            MyBase.OnPropertiesChanged()
+        End Sub
+    End Class
+
+    ''' <summary>A picture editor on a PictureBox; a missing or unreadable picture shows blank.</summary>
+    Public Class PictureEdit
+        Inherits BaseEdit
+        Private ReadOnly _pic As New PictureBox
+
+        Public Sub New()
+            Host(_pic)
+            OnPropertiesChanged()
+        End Sub
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemPictureEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemPictureEdit
+            Get
+                Return DirectCast(Item, RepositoryItemPictureEdit)
+            End Get
+        End Property
+
+        Public Property Image As Image
+            Get
+                Return _pic.Image
+            End Get
+            Set(value As Image)
+                EditValue = value
+            End Set
+        End Property
+
+        Protected Overrides Sub UpdateDisplay()
+            Dim v = EditValue
+            If TypeOf v Is Image Then
+                _pic.Image = DirectCast(v, Image)
+            ElseIf TypeOf v Is Byte() Then
+                Try
+                    _pic.Image = Image.FromStream(New IO.MemoryStream(DirectCast(v, Byte())))
+                Catch ex As ArgumentException
+                    _pic.Image = Nothing
+                End Try
+            Else
+                _pic.Image = Nothing
+            End If
+        End Sub
+
+        Protected Friend Overrides Sub OnPropertiesChanged()
+            Select Case Properties.SizeMode
+                Case PictureSizeMode.Stretch, PictureSizeMode.StretchHorizontal, PictureSizeMode.StretchVertical : _pic.SizeMode = PictureBoxSizeMode.StretchImage
+                Case PictureSizeMode.Zoom, PictureSizeMode.Squeeze : _pic.SizeMode = PictureBoxSizeMode.Zoom
+                Case Else : _pic.SizeMode = PictureBoxSizeMode.CenterImage
+            End Select
+            _pic.BorderStyle = If(Properties.BorderStyle = BorderStyles.NoBorder, System.Windows.Forms.BorderStyle.None, System.Windows.Forms.BorderStyle.FixedSingle)
+            MyBase.OnPropertiesChanged()
+        End Sub
+    End Class
+
+    ''' <summary>A progress bar; Position is the value.</summary>
+    Public Class ProgressBarControl
+        Inherits BaseEdit
+        Protected ReadOnly Bar As New ProgressBar
+
+        Public Sub New()
+            Host(Bar)
+            SetStyle(ControlStyles.Selectable, False)
+        End Sub
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemProgressBar
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemProgressBar
+            Get
+                Return DirectCast(Item, RepositoryItemProgressBar)
+            End Get
+        End Property
+
+        Public Property Position As Integer
+            Get
+                Return Bar.Value
+            End Get
+            Set(value As Integer)
+                EditValue = value
+            End Set
+        End Property
+
+        Public Sub PerformStep()
+            Position = Math.Min(Bar.Maximum, Position + Properties.Step)
+        End Sub
+
+        Public Sub Increment(value As Integer)
+            Position = Math.Min(Bar.Maximum, Position + value)
+        End Sub
+
+        Protected Overrides Sub UpdateDisplay()
+            Bar.Minimum = Properties.Minimum
+            Bar.Maximum = Math.Max(Properties.Minimum, Properties.Maximum)
+            Dim v As Integer
+            If EditValue IsNot Nothing AndAlso Integer.TryParse(Convert.ToString(EditValue), v) Then Bar.Value = Math.Max(Bar.Minimum, Math.Min(Bar.Maximum, v))
+        End Sub
+    End Class
+
+    ''' <summary>A progress bar that runs without end.</summary>
+    Public Class MarqueeProgressBarControl
+        Inherits BaseEdit
+        Private ReadOnly _bar As New ProgressBar With {.Style = ProgressBarStyle.Marquee}
+
+        Public Sub New()
+            Host(_bar)
+            SetStyle(ControlStyles.Selectable, False)
+        End Sub
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemMarqueeProgressBar
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemMarqueeProgressBar
+            Get
+                Return DirectCast(Item, RepositoryItemMarqueeProgressBar)
+            End Get
+        End Property
+
+        Protected Friend Overrides Sub OnPropertiesChanged()
+            _bar.MarqueeAnimationSpeed = If(Properties.Stopped, 0, Properties.MarqueeAnimationSpeed)
+            MyBase.OnPropertiesChanged()
+        End Sub
+    End Class
+
+    ''' <summary>A number editor with up and down buttons.</summary>
+    Public Class SpinEdit
+        Inherits ButtonEdit
+
+        Public Sub New()
+            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinUp))
+            Properties.Buttons.Add(New EditorButton(ButtonPredefines.SpinDown))
+            MyBase.EditValue = 0D
+        End Sub
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemSpinEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemSpinEdit
+            Get
+                Return DirectCast(Item, RepositoryItemSpinEdit)
+            End Get
+        End Property
+
+        Public Property Value As Decimal
+            Get
+                Dim d As Decimal
+                Decimal.TryParse(Convert.ToString(EditValue), d)
+                Return d
+            End Get
+            Set(value As Decimal)
+                EditValue = Clamp(value)
+            End Set
+        End Property
+
+        Private Function Clamp(v As Decimal) As Decimal
+            If Properties.MaxValue > Properties.MinValue Then v = Math.Max(Properties.MinValue, Math.Min(Properties.MaxValue, v))
+            If Not Properties.IsFloatValue Then v = Math.Truncate(v)
+            Return v
+        End Function
+
+        Protected Overrides Function ParseText(text As String) As Object
+            Dim d As Decimal
+            If Decimal.TryParse(text, d) Then Return Clamp(d)
+            Return EditValue
+        End Function
+
+        Protected Overrides Sub OnButtonClick(e As ButtonPressedEventArgs)
+            If e.Button.Kind = ButtonPredefines.SpinUp Then Value += Properties.Increment
+            If e.Button.Kind = ButtonPredefines.SpinDown Then Value -= Properties.Increment
+        End Sub
+    End Class
+
+    ''' <summary>A group of radio buttons from Properties.Items; EditValue is the chosen item's value.</summary>
+    Public Class RadioGroup
+        Inherits BaseEdit
+        Private ReadOnly _panel As New TableLayoutPanel
+        Private _syncing As Boolean
+        Public Event SelectedIndexChanged As EventHandler
+
+        Public Sub New()
+            Host(_panel)
+        End Sub
+
+        Protected Overrides Function CreateProperties() As RepositoryItem
+            Return New RepositoryItemRadioGroup
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemRadioGroup
+            Get
+                Return DirectCast(Item, RepositoryItemRadioGroup)
+            End Get
+        End Property
+
+        Public Property SelectedIndex As Integer
+            Get
+                Return Properties.Items.GetItemIndexByValue(EditValue)
+            End Get
+            Set(value As Integer)
+                EditValue = If(value >= 0 AndAlso value < Properties.Items.Count, Properties.Items(value).Value, Nothing)
+            End Set
+        End Property
+
+        Protected Overrides Sub OnEditValueChanged()
+            MyBase.OnEditValueChanged()
+            RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
+            Properties.RaiseSelectedIndexChanged(Me)
+        End Sub
+
+        Protected Friend Overrides Sub OnPropertiesChanged()
+            If _panel Is Nothing Then Return
+            _panel.Controls.Clear()
+            Dim n = Properties.Items.Count
+            Dim cols = If(Properties.Columns > 0, Properties.Columns, Math.Max(1, n))
+            _panel.ColumnCount = cols
+            _panel.ColumnStyles.Clear()
+            For i = 1 To cols
+                _panel.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100.0F / cols))
+            Next
+            For i = 0 To n - 1
+                Dim index = i
+                Dim rb As New RadioButton With {.Text = Properties.Items(i).Description, .Enabled = Properties.Items(i).Enabled AndAlso Not Properties.ReadOnly, .AutoSize = True}
+                AddHandler rb.CheckedChanged, Sub() If rb.Checked AndAlso Not _syncing Then SelectedIndex = index
+                _panel.Controls.Add(rb)
+            Next
+            MyBase.OnPropertiesChanged()
+        End Sub
+
+        Protected Overrides Sub UpdateDisplay()
+            _syncing = True
+            Dim i = SelectedIndex
+            For k = 0 To _panel.Controls.Count - 1
+                DirectCast(_panel.Controls(k), RadioButton).Checked = (k = i)
+            Next
+            _syncing = False
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,1234 @@
+' Stand-in for DevExpress.XtraGrid.Views.Base.ColumnView and DevExpress.XtraGrid.Views.Grid.GridView (see Grid.vb).
+Imports DevExpress.Utils
+Imports DevExpress.Data
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.XtraEditors.Repository
+Imports DevExpress.XtraGrid.Columns
+Imports DevExpress.XtraGrid.Views.Base
+Imports DevExpress.XtraGrid.Views.Grid
+Imports DevExpress.XtraGrid.Views.Grid.ViewInfo
+Imports DevExpress.XtraPrinting
+
+Namespace DevExpress.XtraGrid.Views.Base
+    ''' <summary>A view with columns over the rows of the grid's data source.</summary>
+    Public Class ColumnView
+        Inherits BaseView
+        Protected Friend Dgv As DataGridView
+        Private _focused As Integer = GridControlRows.InvalidRowHandle
+        Private _focusedColumn As GridColumn
+        Private _syncing As Boolean
+        Private _filter As String = ""
+        Private ReadOnly _selected As New List(Of Integer)
+        Private ReadOnly _unbound As New Dictionary(Of Object, Dictionary(Of String, Object))
+        Public ReadOnly Property Columns As New GridColumnCollection
+        Public ReadOnly Property SortInfo As New GridColumnSortInfoCollection
+        Public ReadOnly Property OptionsBehavior As New ColumnViewOptionsBehavior
+        Public ReadOnly Property OptionsSelection As New OptionsSelection
+        Public ReadOnly Property OptionsView As New OptionsView
+        Public ReadOnly Property OptionsCustomization As New OptionsCustomization
+        Public ReadOnly Property OptionsFind As New OptionsFind
+        Public ReadOnly Property OptionsMenu As New OptionsMenu
+        Public ReadOnly Property OptionsPrint As New OptionsPrint
+        Public ReadOnly Property OptionsNavigation As New OptionsNavigation
+        Public ReadOnly Property OptionsDetail As New OptionsDetail
+        Public ReadOnly Property OptionsFilter As New OptionsFilter
+        Public ReadOnly Property OptionsClipboard As New OptionsClipboard
+        Public ReadOnly Property OptionsLayout As New OptionsLayoutGrid
+        Public ReadOnly Property Appearance As New GridViewAppearances
+        Public ReadOnly Property AppearancePrint As New GridViewAppearances
+        Public Event FocusedRowChanged As FocusedRowChangedEventHandler
+        Public Event FocusedColumnChanged As FocusedColumnChangedEventHandler
+        Public Event CellValueChanged As CellValueChangedEventHandler
+        Public Event CellValueChanging As CellValueChangedEventHandler
+        Public Event ValidateRow As ValidateRowEventHandler
+        Public Event InvalidRowException As InvalidRowExceptionEventHandler
+        Public Event ValidatingEditor As BaseContainerValidateEditorEventHandler
+        Public Event CustomColumnDisplayText As CustomColumnDisplayTextEventHandler
+        Public Event SelectionChanged As SelectionChangedEventHandler
+        Public Event ShowingEditor As CancelEventHandler
+        Public Event ShownEditor As EventHandler
+        Public Event HiddenEditor As EventHandler
+        Public Event RowCountChanged As EventHandler
+        Public Event ColumnFilterChanged As EventHandler
+        Public Event InitNewRow As InitNewRowEventHandler
+        Public Event RowUpdated As RowObjectEventHandler
+
+        Public Sub New()
+            Columns.View = Me
+            SortInfo.View = Me
+        End Sub
+
+        ''' <summary>The rows as the grid shows them.</summary>
+        Public Overrides ReadOnly Property DataSource As Object
+            Get
+                Return Rows()
+            End Get
+        End Property
+
+        Protected Function Rows() As IList
+            If GridControl Is Nothing Then Return Nothing
+            Return ListSource.GetList(GridControl.DataSource, GridControl.DataMember)
+        End Function
+
+        Friend Function FieldType(field As String) As Type
+            Dim t = TryCast(Rows(), ITypedList)
+            Dim p = t?.GetItemProperties(Nothing).Find(field, True)
+            Return p?.PropertyType
+        End Function
+
+        Friend Overrides Sub Attach(grid As GridControl)
+            If Dgv IsNot Nothing Then Return
+            Dgv = New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .AllowUserToAddRows = False,
+                .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .BackgroundColor = SystemColors.Window}
+            grid.Controls.Add(Dgv)
+            AddHandler Dgv.CurrentCellChanged, AddressOf DgvCurrentCellChanged
+            AddHandler Dgv.CellFormatting, AddressOf DgvCellFormatting
+            AddHandler Dgv.CellValueChanged, Sub(s, e) If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then OnCellValueChanged(e.RowIndex, ColumnOf(e.ColumnIndex), Dgv(e.ColumnIndex, e.RowIndex).Value)
+            AddHandler Dgv.CellBeginEdit, Sub(s, e)
+                                              Dim c As New CancelEventArgs
+                                              RaiseEvent ShowingEditor(Me, c)
+                                              e.Cancel = c.Cancel
+                                              If Not c.Cancel Then RaiseEvent ShownEditor(Me, EventArgs.Empty)
+                                          End Sub
+            AddHandler Dgv.CellEndEdit, Sub() RaiseEvent HiddenEditor(Me, EventArgs.Empty)
+            AddHandler Dgv.CellValidating, AddressOf DgvCellValidating
+            AddHandler Dgv.RowValidating, AddressOf DgvRowValidating
+            AddHandler Dgv.SelectionChanged, Sub()
+                                                 If _syncing Then Return
+                                                 _selected.Clear()
+                                                 For Each r As DataGridViewRow In Dgv.SelectedRows
+                                                     _selected.Add(r.Index)
+                                                 Next
+                                                 RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(CollectionChangeAction.Refresh, GridControlRows.InvalidRowHandle))
+                                             End Sub
+            AddHandler Dgv.DataBindingComplete, Sub()
+                                                    If _focused >= 0 AndAlso _focused < Dgv.Rows.Count Then SyncFocusToGrid()
+                                                End Sub
+            AddHandler Dgv.Click, Sub(s, e) RaiseClick(e)
+            AddHandler Dgv.DoubleClick, Sub(s, e) RaiseDoubleClick(e)
+            AddHandler Dgv.KeyDown, Sub(s, e) RaiseKeyDown(e)
+            AddHandler Dgv.KeyPress, Sub(s, e) RaiseKeyPress(e)
+            AddHandler Dgv.KeyUp, Sub(s, e) RaiseKeyUp(e)
+            AddHandler Dgv.MouseDown, Sub(s, e) RaiseMouseDown(e)
+            AddHandler Dgv.MouseUp, Sub(s, e) RaiseMouseUp(e)
+            AddHandler Dgv.MouseMove, Sub(s, e) RaiseMouseMove(e)
+            AddHandler Dgv.GotFocus, Sub(s, e) RaiseGotFocus(e)
+            AddHandler Dgv.LostFocus, Sub(s, e) RaiseLostFocus(e)
+            AddHandler Dgv.CellMouseClick, Sub(s, e) OnCellMouseClick(e)
+            OnDataSourceChanged()
+        End Sub
+
+        Friend Overrides Sub Detach()
+            If Dgv Is Nothing Then Return
+            Dgv.Parent?.Controls.Remove(Dgv)
+            Dgv.Dispose()
+            Dgv = Nothing
+        End Sub
+
+        Protected Overridable Sub OnCellMouseClick(e As DataGridViewCellMouseEventArgs)
+        End Sub
+
+        Friend Overrides Sub OnDataSourceChanged()
+            Dim rows = Me.Rows()
+            If rows IsNot Nothing AndAlso Columns.Count = 0 AndAlso OptionsBehavior.AutoPopulateColumns Then PopulateColumns()
+            ApplyFilter()
+            If Dgv IsNot Nothing Then
+                _syncing = True
+                Dgv.DataSource = rows
+                _syncing = False
+                BuildGridColumns()
+            End If
+            Dim prev = _focused
+            _focused = If(rows IsNot Nothing AndAlso rows.Count > 0, 0, GridControlRows.InvalidRowHandle)
+            _selected.Clear()
+            If _focused >= 0 Then _selected.Add(_focused)
+            MyBase.OnDataSourceChanged()
+            RaiseEvent RowCountChanged(Me, EventArgs.Empty)
+            If prev <> _focused OrElse _focused >= 0 Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, _focused))
+        End Sub
+
+        ''' <summary>Makes a column for each field of the data source.</summary>
+        Public Sub PopulateColumns()
+            Dim t = TryCast(Rows(), ITypedList)
+            If t Is Nothing Then Return
+            Columns.Clear()
+            Dim i = 0
+            For Each p As PropertyDescriptor In t.GetItemProperties(Nothing)
+                Dim c As New GridColumn With {.FieldName = p.Name, .Name = "col" & p.Name, .Caption = p.Name}
+                Columns.Add(c)
+                c.VisibleIndex = i
+                i += 1
+            Next
+        End Sub
+
+        Public Sub PopulateColumns(source As Object)
+            PopulateColumns()
+        End Sub
+
+        Friend Sub ColumnsChanged()
+            If Dgv IsNot Nothing AndAlso Not _syncing Then BuildGridColumns()
+        End Sub
+
+        ''' <summary>Shows the visible columns, in their order, in the data grid view.</summary>
+        Private Sub BuildGridColumns()
+            If Dgv Is Nothing Then Return
+            _syncing = True
+            Dgv.Columns.Clear()
+            Dim editable = OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly
+            For Each c In Columns.Where(Function(x) x.Visible).OrderBy(Function(x) x.VisibleIndex)
+                Dim col As DataGridViewColumn
+                If TypeOf c.ColumnEdit Is RepositoryItemCheckEdit OrElse (c.ColumnEdit Is Nothing AndAlso FieldType(c.FieldName) Is GetType(Boolean)) Then
+                    Dim cb = TryCast(c.ColumnEdit, RepositoryItemCheckEdit)
+                    col = New DataGridViewCheckBoxColumn With {.TrueValue = If(cb?.ValueChecked, True), .FalseValue = If(cb?.ValueUnchecked, False)}
+                Else
+                    col = New DataGridViewTextBoxColumn()
+                End If
+                col.DataPropertyName = c.FieldName
+                col.HeaderText = c.GetCaption
+                col.Name = If(c.Name <> "", c.Name, c.FieldName)
+                col.Width = Math.Max(20, c.Width)
+                col.ReadOnly = Not editable OrElse Not c.OptionsColumn.AllowEdit OrElse c.OptionsColumn.ReadOnly
+                col.Tag = c
+                If c.SortOrder <> ColumnSortOrder.None Then col.SortMode = DataGridViewColumnSortMode.Automatic
+                Dgv.Columns.Add(col)
+            Next
+            Dgv.ReadOnly = Not editable
+            Dgv.MultiSelect = OptionsSelection.MultiSelect
+            Dgv.ColumnHeadersVisible = OptionsView.ShowColumnHeaders
+            Dgv.RowHeadersVisible = OptionsView.ShowIndicator
+            Dgv.AutoSizeColumnsMode = If(OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
+            _syncing = False
+        End Sub
+
+        Private Function ColumnOf(index As Integer) As GridColumn
+            If Dgv Is Nothing OrElse index < 0 OrElse index >= Dgv.Columns.Count Then Return Nothing
+            Return TryCast(Dgv.Columns(index).Tag, GridColumn)
+        End Function
+
+        Private Sub DgvCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+            Dim c = ColumnOf(e.ColumnIndex)
+            If c Is Nothing OrElse e.RowIndex < 0 OrElse TypeOf Dgv.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then Return
+            If Not IsBound(c) Then e.Value = GetRowCellValue(e.RowIndex, c)
+            e.Value = CellText(e.RowIndex, c, e.Value)
+            e.FormattingApplied = True
+        End Sub
+
+        Private Function IsBound(c As GridColumn) As Boolean
+            Return FieldType(c.FieldName) IsNot Nothing
+        End Function
+
+        ''' <summary>The text of a cell: the column editor's or display format's text, then CustomColumnDisplayText.</summary>
+        Private Function CellText(rowHandle As Integer, c As GridColumn, value As Object) As String
+            Dim text As String
+            If c.ColumnEdit IsNot Nothing Then
+                text = c.ColumnEdit.GetDisplayText(value)
+            ElseIf c.DisplayFormat.FormatType <> FormatType.None Then
+                text = c.DisplayFormat.GetDisplayText(value)
+            Else
+                text = If(value Is Nothing OrElse TypeOf value Is DBNull, "", Convert.ToString(value))
+            End If
+            Dim e As New CustomColumnDisplayTextEventArgs(c, value, text, rowHandle)
+            RaiseEvent CustomColumnDisplayText(Me, e)
+            Return e.DisplayText
+        End Function
+
+        Private Sub DgvCellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs)
+            If Dgv.IsCurrentCellInEditMode = False Then Return
+            Dim v As New BaseContainerValidateEditorEventArgs(e.FormattedValue)
+            RaiseEvent ValidatingEditor(Me, v)
+            If Not v.Valid Then
+                e.Cancel = True
+                Dgv.Rows(e.RowIndex).ErrorText = v.ErrorText
+            End If
+        End Sub
+
+        Private Sub DgvRowValidating(sender As Object, e As DataGridViewCellCancelEventArgs)
+            If _syncing OrElse e.RowIndex < 0 Then Return
+            If Not ValidateRowAt(e.RowIndex) Then e.Cancel = True
+        End Sub
+
+        ''' <summary>Runs ValidateRow for a row; an invalid row raises InvalidRowException (which shows the error unless handled).</summary>
+        Private Function ValidateRowAt(handle As Integer) As Boolean
+            Dim v As New ValidateRowEventArgs(handle, GetRow(handle))
+            RaiseEvent ValidateRow(Me, v)
+            If v.Valid Then Return True
+            Dim x As New InvalidRowExceptionEventArgs(v.ErrorText, v.Row)
+            RaiseEvent InvalidRowException(Me, x)
+            If x.ExceptionMode = XtraEditors.Controls.ExceptionMode.DisplayError Then MessageBox.Show(x.ErrorText, x.WindowCaption)
+            Return x.ExceptionMode = XtraEditors.Controls.ExceptionMode.Ignore
+        End Function
+
+        Private Sub DgvCurrentCellChanged(sender As Object, e As EventArgs)
+            If _syncing OrElse Dgv.CurrentCell Is Nothing Then Return
+            Dim row = Dgv.CurrentCell.RowIndex
+            If row <> _focused Then
+                Dim prev = _focused
+                _focused = row
+                RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, row))
+            End If
+            Dim col = ColumnOf(Dgv.CurrentCell.ColumnIndex)
+            If col IsNot _focusedColumn Then
+                Dim prevCol = _focusedColumn
+                _focusedColumn = col
+                RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(prevCol, col))
+            End If
+        End Sub
+
+        Private Sub SyncFocusToGrid()
+            If Dgv Is Nothing OrElse _focused < 0 OrElse _focused >= Dgv.Rows.Count OrElse Dgv.Columns.Count = 0 Then Return
+            _syncing = True
+            Try
+                Dim colIndex = If(_focusedColumn IsNot Nothing, Dgv.Columns.Cast(Of DataGridViewColumn).FirstOrDefault(Function(c) c.Tag Is _focusedColumn)?.Index, Nothing)
+                Dgv.CurrentCell = Dgv(If(colIndex, Dgv.FirstDisplayedCell?.ColumnIndex).GetValueOrDefault(0), _focused)
+            Catch ex As InvalidOperationException
+            Finally
+                _syncing = False
+            End Try
+        End Sub
+
+        Public Property FocusedRowHandle As Integer
+            Get
+                Dim rows = Me.Rows()
+                If rows Is Nothing OrElse rows.Count = 0 Then Return GridControlRows.InvalidRowHandle
+                Return _focused
+            End Get
+            Set(value As Integer)
+                Dim rows = Me.Rows()
+                If rows Is Nothing OrElse value < 0 OrElse value >= rows.Count Then Return
+                If value = _focused Then Return
+                Dim prev = _focused
+                _focused = value
+                If Not OptionsSelection.MultiSelect Then _selected.Clear() : _selected.Add(value)
+                SyncFocusToGrid()
+                RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+            End Set
+        End Property
+
+        Public Property FocusedColumn As GridColumn
+            Get
+                Return If(_focusedColumn, Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).FirstOrDefault())
+            End Get
+            Set(value As GridColumn)
+                Dim prev = _focusedColumn
+                _focusedColumn = value
+                SyncFocusToGrid()
+                If prev IsNot value Then RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(prev, value))
+            End Set
+        End Property
+
+        Public ReadOnly Property RowCount As Integer
+            Get
+                Return If(Rows()?.Count, 0)
+            End Get
+        End Property
+
+        Public ReadOnly Property DataRowCount As Integer
+            Get
+                Return RowCount
+            End Get
+        End Property
+
+        Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
+            Return rowHandle >= 0 AndAlso rowHandle < RowCount
+        End Function
+
+        Public Function IsDataRow(rowHandle As Integer) As Boolean
+            Return IsValidRowHandle(rowHandle)
+        End Function
+
+        Public Function GetRow(rowHandle As Integer) As Object
+            Dim rows = Me.Rows()
+            If rows Is Nothing OrElse rowHandle < 0 OrElse rowHandle >= rows.Count Then Return Nothing
+            Return rows(rowHandle)
+        End Function
+
+        Public Function GetFocusedRow() As Object
+            Return GetRow(FocusedRowHandle)
+        End Function
+
+        Public Function GetDataRow(rowHandle As Integer) As DataRow
+            Dim r = GetRow(rowHandle)
+            Return If(TryCast(r, DataRowView)?.Row, TryCast(r, DataRow))
+        End Function
+
+        Public Function GetFocusedDataRow() As DataRow
+            Return GetDataRow(FocusedRowHandle)
+        End Function
+
+        Public Function GetDataSourceRowIndex(rowHandle As Integer) As Integer
+            Dim rv = TryCast(GetRow(rowHandle), DataRowView)
+            If rv IsNot Nothing Then Return rv.Row.Table.Rows.IndexOf(rv.Row)
+            Return rowHandle
+        End Function
+
+        Public Function GetRowHandle(dataSourceIndex As Integer) As Integer
+            Dim rows = Me.Rows()
+            Dim view = TryCast(rows, DataView)
+            If view IsNot Nothing Then
+                If dataSourceIndex < 0 OrElse dataSourceIndex >= view.Table.Rows.Count Then Return GridControlRows.InvalidRowHandle
+                Dim target = view.Table.Rows(dataSourceIndex)
+                For i = 0 To view.Count - 1
+                    If view(i).Row Is target Then Return i
+                Next
+                Return GridControlRows.InvalidRowHandle
+            End If
+            Return If(dataSourceIndex >= 0 AndAlso dataSourceIndex < RowCount, dataSourceIndex, GridControlRows.InvalidRowHandle)
+        End Function
+
+        Private Function FieldOf(column As Object) As String
+            Dim c = TryCast(column, GridColumn)
+            If c IsNot Nothing Then Return c.FieldName
+            Return Convert.ToString(column)
+        End Function
+
+        ''' <summary>The value of a cell; columns without a data field keep the values set on them.</summary>
+        Public Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
+            Dim r = GetRow(rowHandle)
+            If r Is Nothing Then Return Nothing
+            Dim field = FieldOf(column)
+            If FieldType(field) IsNot Nothing OrElse Not (TypeOf r Is DataRowView) Then
+                Dim v = ListSource.GetValue(r, field)
+                If v IsNot Nothing OrElse FieldType(field) IsNot Nothing Then Return v
+            End If
+            Dim values As Dictionary(Of String, Object) = Nothing
+            If _unbound.TryGetValue(RowKey(r), values) AndAlso values.ContainsKey(field) Then Return values(field)
+            Return Nothing
+        End Function
+
+        Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
+            Return GetRowCellValue(rowHandle, CObj(fieldName))
+        End Function
+
+        Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
+            Return GetRowCellValue(rowHandle, CObj(column))
+        End Function
+
+        Private Shared Function RowKey(r As Object) As Object
+            Return If(TryCast(r, DataRowView)?.Row, r)
+        End Function
+
+        Public Function GetFocusedRowCellValue(column As Object) As Object
+            Return GetRowCellValue(FocusedRowHandle, column)
+        End Function
+
+        Public Function GetFocusedRowCellValue(fieldName As String) As Object
+            Return GetRowCellValue(FocusedRowHandle, CObj(fieldName))
+        End Function
+
+        Public Function GetFocusedRowCellValue(column As GridColumn) As Object
+            Return GetRowCellValue(FocusedRowHandle, CObj(column))
+        End Function
+
+        Public Function GetRowCellDisplayText(rowHandle As Integer, column As Object) As String
+            Dim c = If(TryCast(column, GridColumn), Columns(Convert.ToString(column)))
+            Dim v = GetRowCellValue(rowHandle, column)
+            If c Is Nothing Then Return If(v Is Nothing OrElse TypeOf v Is DBNull, "", Convert.ToString(v))
+            Return CellText(rowHandle, c, v)
+        End Function
+
+        Public Function GetRowCellDisplayText(rowHandle As Integer, fieldName As String) As String
+            Return GetRowCellDisplayText(rowHandle, CObj(fieldName))
+        End Function
+
+        Public Function GetFocusedDisplayText() As String
+            Return GetRowCellDisplayText(FocusedRowHandle, CObj(FocusedColumn))
+        End Function
+
+        Public Function GetFocusedValue() As Object
+            Return GetRowCellValue(FocusedRowHandle, CObj(FocusedColumn))
+        End Function
+
+        Public Property FocusedValue As Object
+            Get
+                Return GetFocusedValue()
+            End Get
+            Set(value As Object)
+                SetRowCellValue(FocusedRowHandle, FocusedColumn, value)
+            End Set
+        End Property
+
+        ''' <summary>Writes a cell into the bound row and raises CellValueChanged.</summary>
+        Public Sub SetRowCellValue(rowHandle As Integer, column As Object, value As Object)
+            Dim r = GetRow(rowHandle)
+            If r Is Nothing Then Return
+            Dim field = FieldOf(column)
+            Dim c = If(TryCast(column, GridColumn), Columns(field))
+            RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(rowHandle, c, value))
+            If FieldType(field) IsNot Nothing Then
+                ListSource.SetValue(r, field, value)
+            Else
+                Dim key = RowKey(r)
+                If Not _unbound.ContainsKey(key) Then _unbound(key) = New Dictionary(Of String, Object)
+                _unbound(key)(field) = value
+            End If
+            If Dgv IsNot Nothing AndAlso rowHandle < Dgv.Rows.Count Then Dgv.InvalidateRow(rowHandle)
+            OnCellValueChanged(rowHandle, c, value)
+        End Sub
+
+        Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
+            SetRowCellValue(rowHandle, CObj(fieldName), value)
+        End Sub
+
+        Public Sub SetRowCellValue(rowHandle As Integer, column As GridColumn, value As Object)
+            SetRowCellValue(rowHandle, CObj(column), value)
+        End Sub
+
+        Public Sub SetFocusedRowCellValue(column As Object, value As Object)
+            SetRowCellValue(FocusedRowHandle, column, value)
+        End Sub
+
+        Public Sub SetFocusedRowCellValue(fieldName As String, value As Object)
+            SetRowCellValue(FocusedRowHandle, CObj(fieldName), value)
+        End Sub
+
+        Public Sub SetFocusedValue(value As Object)
+            FocusedValue = value
+        End Sub
+
+        Private Sub OnCellValueChanged(rowHandle As Integer, c As GridColumn, value As Object)
+            RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, c, value))
+        End Sub
+
+        Public ReadOnly Property SelectedRowsCount As Integer
+            Get
+                Return GetSelectedRows().Length
+            End Get
+        End Property
+
+        Public Function GetSelectedRows() As Integer()
+            Dim n = RowCount
+            If OptionsSelection.MultiSelect Then Return _selected.Where(Function(i) i >= 0 AndAlso i < n).Distinct().OrderBy(Function(i) i).ToArray()
+            Return If(IsValidRowHandle(FocusedRowHandle), {FocusedRowHandle}, New Integer() {})
+        End Function
+
+        Public Function IsRowSelected(rowHandle As Integer) As Boolean
+            Return GetSelectedRows().Contains(rowHandle)
+        End Function
+
+        Public Sub SelectRow(rowHandle As Integer)
+            If Not IsValidRowHandle(rowHandle) OrElse _selected.Contains(rowHandle) Then Return
+            _selected.Add(rowHandle)
+            SyncSelection()
+            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(CollectionChangeAction.Add, rowHandle))
+        End Sub
+
+        Public Sub UnselectRow(rowHandle As Integer)
+            If Not _selected.Remove(rowHandle) Then Return
+            SyncSelection()
+            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(CollectionChangeAction.Remove, rowHandle))
+        End Sub
+
+        Public Sub SelectRange(startRowHandle As Integer, endRowHandle As Integer)
+            For i = Math.Min(startRowHandle, endRowHandle) To Math.Max(startRowHandle, endRowHandle)
+                If IsValidRowHandle(i) AndAlso Not _selected.Contains(i) Then _selected.Add(i)
+            Next
+            SyncSelection()
+            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(CollectionChangeAction.Refresh, GridControlRows.InvalidRowHandle))
+        End Sub
+
+        Public Sub ClearSelection()
+            _selected.Clear()
+            SyncSelection()
+            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(CollectionChangeAction.Refresh, GridControlRows.InvalidRowHandle))
+        End Sub
+
+        Public Sub SelectAll()
+            SelectRange(0, RowCount - 1)
+        End Sub
+
+        Private Sub SyncSelection()
+            If Dgv Is Nothing Then Return
+            _syncing = True
+            Dgv.ClearSelection()
+            For Each i In _selected
+                If i < Dgv.Rows.Count Then Dgv.Rows(i).Selected = True
+            Next
+            _syncing = False
+        End Sub
+
+        Public Sub DeleteRow(rowHandle As Integer)
+            Dim r = GetRow(rowHandle)
+            If r Is Nothing Then Return
+            Dim rv = TryCast(r, DataRowView)
+            If rv IsNot Nothing Then rv.Delete() Else Rows().RemoveAt(rowHandle)
+            RaiseEvent RowCountChanged(Me, EventArgs.Empty)
+            If _focused >= RowCount Then FocusedRowHandle = RowCount - 1
+        End Sub
+
+        Public Sub DeleteSelectedRows()
+            For Each h In GetSelectedRows().OrderByDescending(Function(i) i)
+                DeleteRow(h)
+            Next
+        End Sub
+
+        ''' <summary>Adds an empty row to the data source and focuses it.</summary>
+        Public Sub AddNewRow()
+            Dim rows = Me.Rows()
+            If rows Is Nothing Then Return
+            Dim view = TryCast(rows, DataView)
+            If view IsNot Nothing Then
+                Dim rv = view.AddNew()
+                rv.EndEdit()
+            ElseIf TypeOf rows Is IBindingList Then
+                DirectCast(rows, IBindingList).AddNew()
+            End If
+            Dim h = rows.Count - 1
+            RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(h))
+            RaiseEvent RowCountChanged(Me, EventArgs.Empty)
+            FocusedRowHandle = h
+        End Sub
+
+        Public Function UpdateCurrentRow() As Boolean
+            PostEditor()
+            If Not IsValidRowHandle(FocusedRowHandle) Then Return True
+            If Not ValidateRowAt(FocusedRowHandle) Then Return False
+            TryCast(GetFocusedRow(), DataRowView)?.EndEdit()
+            RaiseEvent RowUpdated(Me, New RowObjectEventArgs(FocusedRowHandle, GetFocusedRow()))
+            Return True
+        End Function
+
+        Public Function PostEditor() As Boolean
+            If Dgv IsNot Nothing AndAlso Dgv.IsCurrentCellInEditMode Then Return Dgv.EndEdit()
+            Return True
+        End Function
+
+        Public Sub CloseEditor()
+            PostEditor()
+        End Sub
+
+        Public Sub ShowEditor()
+            If Dgv IsNot Nothing AndAlso Dgv.CurrentCell IsNot Nothing Then Dgv.BeginEdit(True)
+        End Sub
+
+        Public Sub HideEditor()
+            If Dgv IsNot Nothing Then Dgv.CancelEdit()
+        End Sub
+
+        Public ReadOnly Property IsEditing As Boolean
+            Get
+                Return Dgv IsNot Nothing AndAlso Dgv.IsCurrentCellInEditMode
+            End Get
+        End Property
+
+        Public ReadOnly Property EditingValue As Object
+            Get
+                If Dgv IsNot Nothing AndAlso Dgv.IsCurrentCellInEditMode Then Return Dgv.CurrentCell.EditedFormattedValue
+                Return GetFocusedValue()
+            End Get
+        End Property
+
+        Public Sub MoveFirst()
+            FocusedRowHandle = 0
+        End Sub
+        Public Sub MoveLast()
+            FocusedRowHandle = RowCount - 1
+        End Sub
+        Public Sub MoveNext()
+            FocusedRowHandle = _focused + 1
+        End Sub
+        Public Sub MovePrev()
+            FocusedRowHandle = _focused - 1
+        End Sub
+        Public Sub MoveBy(delta As Integer)
+            FocusedRowHandle = _focused + delta
+        End Sub
+
+        ''' <summary>The first row whose field holds the value, from <paramref name="startRowHandle"/>.</summary>
+        Public Function LocateByValue(startRowHandle As Integer, column As GridColumn, value As Object) As Integer
+            For i = Math.Max(0, startRowHandle) To RowCount - 1
+                If ListSource.SameValue(GetRowCellValue(i, column), value) Then Return i
+            Next
+            Return GridControlRows.InvalidRowHandle
+        End Function
+
+        Public Function LocateByValue(fieldName As String, value As Object) As Integer
+            For i = 0 To RowCount - 1
+                If ListSource.SameValue(GetRowCellValue(i, fieldName), value) Then Return i
+            Next
+            Return GridControlRows.InvalidRowHandle
+        End Function
+
+        ''' <summary>The row filter (DataView filter syntax, which the grid's criteria strings share).</summary>
+        Public Property ActiveFilterString As String
+            Get
+                Return _filter
+            End Get
+            Set(value As String)
+                _filter = If(value, "")
+                ApplyFilter()
+                RaiseEvent ColumnFilterChanged(Me, EventArgs.Empty)
+                RaiseEvent RowCountChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property ActiveFilterEnabled As Boolean = True
+
+        Private Sub ApplyFilter()
+            Dim view = TryCast(Rows(), DataView)
+            If view IsNot Nothing AndAlso (view.RowFilter <> _filter) Then view.RowFilter = If(ActiveFilterEnabled, _filter, "")
+        End Sub
+
+        Public Sub ClearColumnsFilter()
+            ActiveFilterString = ""
+        End Sub
+
+        Friend Sub ApplySort()
+            Dim view = TryCast(Rows(), DataView)
+            If view Is Nothing Then Return
+            view.Sort = String.Join(", ", Columns.Where(Function(c) c.SortOrder <> ColumnSortOrder.None AndAlso FieldType(c.FieldName) IsNot Nothing).
+                Select(Function(c) "[" & c.FieldName & "]" & If(c.SortOrder = ColumnSortOrder.Descending, " DESC", "")))
+        End Sub
+
+        Public Sub ClearSorting()
+            For Each c In Columns
+                c.SortOrder = ColumnSortOrder.None
+            Next
+            SortInfo.Clear()
+        End Sub
+
+        Public Overrides Sub RefreshData()
+            Dgv?.Refresh()
+            If Dgv IsNot Nothing AndAlso GridControl IsNot Nothing AndAlso Dgv.DataSource IsNot Rows() Then OnDataSourceChanged()
+        End Sub
+
+        Public Sub RefreshRow(rowHandle As Integer)
+            If Dgv IsNot Nothing AndAlso rowHandle >= 0 AndAlso rowHandle < Dgv.Rows.Count Then Dgv.InvalidateRow(rowHandle)
+        End Sub
+
+        Public Overrides Sub Invalidate()
+            Dgv?.Invalidate()
+        End Sub
+
+        Public Sub SetColumnError(column As GridColumn, errorText As String)
+            If Dgv Is Nothing OrElse Dgv.CurrentRow Is Nothing Then Return
+            If column Is Nothing Then
+                Dgv.CurrentRow.ErrorText = errorText
+            Else
+                Dim col = Dgv.Columns.Cast(Of DataGridViewColumn).FirstOrDefault(Function(x) x.Tag Is column)
+                If col IsNot Nothing Then Dgv.CurrentRow.Cells(col.Index).ErrorText = errorText
+            End If
+        End Sub
+
+        Public Sub ClearColumnErrors()
+            If Dgv Is Nothing Then Return
+            For Each r As DataGridViewRow In Dgv.Rows
+                r.ErrorText = ""
+                For Each c As DataGridViewCell In r.Cells
+                    c.ErrorText = ""
+                Next
+            Next
+        End Sub
+
+        ''' <summary>The visible columns and every row's cell texts.</summary>
+        Public Overrides Function GetExportTable() As ExportTable
+            Dim t As New ExportTable With {.Title = ViewCaption}
+            Dim cols = Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).ToList()
+            t.Headers.AddRange(cols.Select(Function(c) c.GetCaption))
+            For h = 0 To RowCount - 1
+                Dim hh = h
+                t.Rows.Add(cols.Select(Function(c) GetRowCellDisplayText(hh, CObj(c))).ToList())
+            Next
+            Return t
+        End Function
+
+        ''' <summary>Widens a column to its header and cell texts.</summary>
+        Friend Sub BestFitColumn(c As GridColumn)
+            Dim font = If(Dgv?.Font, Control.DefaultFont)
+            Dim w = TextRenderer.MeasureText(c.GetCaption, font).Width
+            For h = 0 To Math.Min(RowCount, 1000) - 1
+                w = Math.Max(w, TextRenderer.MeasureText(GetRowCellDisplayText(h, CObj(c)), font).Width)
+            Next
+            c.Width = w + 12
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraGrid.Views.Grid
+
+    Public Enum GridMultiSelectMode
+        RowSelect
+        CellSelect
+        CheckBoxRowSelect
+    End Enum
+
+    Public Enum GridEditingMode
+        [Default]
+        Inplace
+        EditForm
+        EditFormInplace
+        EditFormInplaceHideCurrentRow
+    End Enum
+
+    Public Enum GridBestFitMode
+        [Default]
+        Fast
+        Full
+    End Enum
+
+    Public Class OptionsEditForm
+        Public Property ShowOnDoubleClick As DefaultBoolean
+        Public Property EditFormColumnCount As Integer = 3
+    End Class
+
+    Public Enum DrawFocusRectStyle
+        None
+        CellFocus
+        RowFocus
+        RowFullFocus
+    End Enum
+
+    Public Enum GridMenuType
+        Column
+        Group
+        Summary
+        Row
+        User
+    End Enum
+
+
+    Public Delegate Sub RowCellClickEventHandler(sender As Object, e As RowCellClickEventArgs)
+    Public Delegate Sub RowClickEventHandler(sender As Object, e As RowClickEventArgs)
+    Public Delegate Sub RowStyleEventHandler(sender As Object, e As RowStyleEventArgs)
+    Public Delegate Sub RowCellStyleEventHandler(sender As Object, e As RowCellStyleEventArgs)
+    Public Delegate Sub PopupMenuShowingEventHandler(sender As Object, e As PopupMenuShowingEventArgs)
+    Public Delegate Sub RowIndicatorCustomDrawEventHandler(sender As Object, e As RowIndicatorCustomDrawEventArgs)
+
+    Public Class RowClickEventArgs
+        Inherits Utils.DXMouseEventArgs
+        Public Sub New(e As MouseEventArgs, rowHandle As Integer)
+            MyBase.New(e.Button, e.Clicks, e.X, e.Y, e.Delta)
+            Me.RowHandle = rowHandle
+        End Sub
+        Public ReadOnly Property RowHandle As Integer
+    End Class
+
+    Public Class RowCellClickEventArgs
+        Inherits RowClickEventArgs
+        Public Sub New(e As MouseEventArgs, rowHandle As Integer, column As GridColumn, value As Object)
+            MyBase.New(e, rowHandle)
+            Me.Column = column : CellValue = value
+        End Sub
+        Public ReadOnly Property Column As GridColumn
+        Public ReadOnly Property CellValue As Object
+    End Class
+
+    Public Class RowStyleEventArgs
+        Inherits EventArgs
+        Public Sub New(rowHandle As Integer, appearance As AppearanceObject)
+            Me.RowHandle = rowHandle : Me.Appearance = appearance
+        End Sub
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Appearance As AppearanceObject
+    End Class
+
+    Public Class RowCellStyleEventArgs
+        Inherits RowStyleEventArgs
+        Public Sub New(rowHandle As Integer, column As GridColumn, appearance As AppearanceObject)
+            MyBase.New(rowHandle, appearance)
+            Me.Column = column
+        End Sub
+        Public ReadOnly Property Column As GridColumn
+        Public ReadOnly Property CellValue As Object
+    End Class
+
+    Public Class RowIndicatorCustomDrawEventArgs
+        Inherits EventArgs
+        Public Property Handled As Boolean
+        Public Property Bounds As Rectangle
+        Public Property Graphics As Graphics
+        Public ReadOnly Property Cache As Graphics
+            Get
+                Return Graphics
+            End Get
+        End Property
+        Public Property RowHandle As Integer
+        Public ReadOnly Property Info As New IndicatorObjectInfoArgs
+    End Class
+
+    Public Class IndicatorObjectInfoArgs
+        Public Property DisplayText As String
+        Public Property ImageIndex As Integer
+        Public Property ImageCollection As Object
+    End Class
+
+    ''' <summary>The context menu a grid is about to show; handlers may fill or cancel it.</summary>
+    Public Class PopupMenuShowingEventArgs
+        Inherits EventArgs
+        Public Sub New(menuType As GridMenuType, hitInfo As GridHitInfo, point As Point)
+            Me.MenuType = menuType : Me.HitInfo = hitInfo : Me.Point = point
+        End Sub
+        Public ReadOnly Property MenuType As GridMenuType
+        Public ReadOnly Property HitInfo As GridHitInfo
+        Public ReadOnly Property Point As Point
+        Public Property Allow As Boolean = True
+        Public Property Menu As Utils.Menu.DXPopupMenu
+    End Class
+
+
+    ''' <summary>The usual grid view: rows and columns with focus, selection, row events and hit tests.</summary>
+    Public Class GridView
+        Inherits ColumnView
+        Public Property GroupPanelText As String = ""
+        Public Property RowHeight As Integer = -1
+        Public Property FocusRectStyle As DrawFocusRectStyle
+        Public Property VertScrollVisibility As ScrollVisibility = ScrollVisibility.Auto
+        Public Property HorzScrollVisibility As ScrollVisibility = ScrollVisibility.Auto
+        Public Property ColumnPanelRowHeight As Integer = -1
+        Public Property CustomizationFormBounds As Rectangle
+        Public ReadOnly Property GroupSummary As New GridColumnSummaryItemCollection
+        Public ReadOnly Property FormatConditions As New List(Of Object)
+        Public ReadOnly Property FormatRules As New List(Of Object)
+        Public Event RowCellClick As RowCellClickEventHandler
+        Public Event RowClick As RowClickEventHandler
+        Public Event RowStyle As RowStyleEventHandler
+        Public Event RowCellStyle As RowCellStyleEventHandler
+        Public Event PopupMenuShowing As PopupMenuShowingEventHandler
+        Public Event CustomDrawCell As RowCellCustomDrawEventHandler
+        Public Event CustomDrawRowIndicator As RowIndicatorCustomDrawEventHandler
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(grid As GridControl)
+            GridControl = grid
+        End Sub
+
+        Friend Overrides Sub Attach(grid As GridControl)
+            MyBase.Attach(grid)
+            AddHandler Dgv.CellFormatting, AddressOf StyleCell
+            AddHandler Dgv.CellMouseDown, Sub(s, e)
+                                              If e.Button <> MouseButtons.Right Then Return
+                                              Dim hit = CalcHitInfo(Dgv.PointToClient(Cursor.Position))
+                                              Dim p As New PopupMenuShowingEventArgs(If(hit.InColumn, GridMenuType.Column, GridMenuType.Row), hit, Dgv.PointToClient(Cursor.Position))
+                                              RaiseEvent PopupMenuShowing(Me, p)
+                                              If p.Allow AndAlso p.Menu IsNot Nothing Then p.Menu.Show(Dgv, p.Point)
+                                          End Sub
+        End Sub
+
+        Protected Overrides Sub OnCellMouseClick(e As DataGridViewCellMouseEventArgs)
+            If e.RowIndex < 0 Then Return
+            Dim m As New MouseEventArgs(e.Button, e.Clicks, e.X, e.Y, e.Delta)
+            RaiseEvent RowClick(Me, New RowClickEventArgs(m, e.RowIndex))
+            If e.ColumnIndex < 0 Then Return
+            Dim c = TryCast(Dgv.Columns(e.ColumnIndex).Tag, GridColumn)
+            RaiseEvent RowCellClick(Me, New RowCellClickEventArgs(m, e.RowIndex, c, GetRowCellValue(e.RowIndex, c)))
+        End Sub
+
+        ''' <summary>Applies the row and cell appearances that RowStyle/RowCellStyle handlers set.</summary>
+        Private Sub StyleCell(sender As Object, e As DataGridViewCellFormattingEventArgs)
+            If e.RowIndex < 0 Then Return
+            Dim look As New AppearanceObject
+            look.Assign(Appearance.Row)
+            If OptionsView.EnableAppearanceEvenRow AndAlso e.RowIndex Mod 2 = 0 Then look.Assign(Appearance.EvenRow)
+            If OptionsView.EnableAppearanceOddRow AndAlso e.RowIndex Mod 2 = 1 Then look.Assign(Appearance.OddRow)
+            RaiseEvent RowStyle(Me, New RowStyleEventArgs(e.RowIndex, look))
+            If e.ColumnIndex >= 0 Then RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(e.RowIndex, TryCast(Dgv.Columns(e.ColumnIndex).Tag, GridColumn), look))
+            If look.Options.UseBackColor Then e.CellStyle.BackColor = look.BackColor
+            If look.Options.UseForeColor Then e.CellStyle.ForeColor = look.ForeColor
+            If look.Options.UseFont Then e.CellStyle.Font = look.Font
+        End Sub
+
+        Public Function CalcHitInfo(p As Point) As GridHitInfo
+            Dim info As New GridHitInfo With {.HitPoint = p}
+            If Dgv Is Nothing Then Return info
+            Dim h = Dgv.HitTest(p.X, p.Y)
+            Select Case h.Type
+                Case DataGridViewHitTestType.Cell
+                    info.HitTest = GridHitTest.RowCell
+                Case DataGridViewHitTestType.RowHeader
+                    info.HitTest = GridHitTest.RowIndicator
+                Case DataGridViewHitTestType.ColumnHeader
+                    info.HitTest = GridHitTest.Column
+                Case DataGridViewHitTestType.None
+                    info.HitTest = GridHitTest.EmptyRow
+                Case Else
+                    info.HitTest = GridHitTest.None
+            End Select
+            If h.RowIndex >= 0 Then info.RowHandle = h.RowIndex
+            If h.ColumnIndex >= 0 Then info.Column = TryCast(Dgv.Columns(h.ColumnIndex).Tag, GridColumn)
+            Return info
+        End Function
+
+        Public Function CalcHitInfo(x As Integer, y As Integer) As GridHitInfo
+            Return CalcHitInfo(New Point(x, y))
+        End Function
+
+        Public Property TopRowIndex As Integer
+            Get
+                Return If(Dgv Is Nothing, 0, Math.Max(0, Dgv.FirstDisplayedScrollingRowIndex))
+            End Get
+            Set(value As Integer)
+                If Dgv IsNot Nothing AndAlso value >= 0 AndAlso value < Dgv.Rows.Count Then Dgv.FirstDisplayedScrollingRowIndex = value
+            End Set
+        End Property
+
+        Public Sub MakeRowVisible(rowHandle As Integer)
+            TopRowIndex = rowHandle
+        End Sub
+
+        Public Sub MakeRowVisible(rowHandle As Integer, invalidate As Boolean)
+            TopRowIndex = rowHandle
+        End Sub
+
+        Public Sub BestFitColumns()
+            For Each c In Columns.Where(Function(x) x.Visible)
+                c.BestFit()
+            Next
+        End Sub
+
+        Public Sub BestFitColumns(applyAutoWidth As Boolean)
+            BestFitColumns()
+        End Sub
+
+        Public ReadOnly Property GroupCount As Integer
+            Get
+                Return 0
+            End Get
+        End Property
+
+        Public Sub ExpandAllGroups()
+        End Sub
+
+        Public Sub CollapseAllGroups()
+        End Sub
+
+        Public Function IsGroupRow(rowHandle As Integer) As Boolean
+            Return False
+        End Function
+
+        Public Function IsNewItemRow(rowHandle As Integer) As Boolean
+            Return rowHandle = GridControlRows.NewItemRow
+        End Function
+
+        Public Function GetChildRowCount(rowHandle As Integer) As Integer
+            Return 0
+        End Function
+
+        Public Sub ShowFindPanel()
+        End Sub
+
+        Public Sub HideFindPanel()
+        End Sub
+
+        Public Sub ShowCustomization()
+        End Sub
+
+        Public Function GetViewInfo() As ViewInfo.GridViewInfo
+            Return New ViewInfo.GridViewInfo(Me)
+        End Function
+
+        Public ReadOnly Property ActiveFilter As New ViewFilter(Me)
+        Public Property FixedLineWidth As Integer = 2
+
+        Public ReadOnly Property FilteredColumnsCount As Integer
+            Get
+                Return If(ActiveFilterString = "", 0, Columns.Where(Function(c) ActiveFilterString.Contains("[" & c.FieldName & "]")).Count())
+            End Get
+        End Property
+        Public Property FilterPanelText As String = ""
+        Public Property ViewCaptionHeight As Integer = -1
+        Public Property GroupRowHeight As Integer = -1
+        Public ReadOnly Property OptionsEditForm As New OptionsEditForm
+
+        Public ReadOnly Property VisibleColumns As List(Of GridColumn)
+            Get
+                Return Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).ToList()
+            End Get
+        End Property
+
+        Public ReadOnly Property SortedColumns As List(Of GridColumn)
+            Get
+                Return Columns.Where(Function(c) c.SortOrder <> ColumnSortOrder.None).ToList()
+            End Get
+        End Property
+
+        Public ReadOnly Property IsFirstRow As Boolean
+            Get
+                Return FocusedRowHandle = 0
+            End Get
+        End Property
+
+        Public ReadOnly Property IsLastRow As Boolean
+            Get
+                Return FocusedRowHandle = RowCount - 1
+            End Get
+        End Property
+
+        Public Function GetFocusedDataSourceRowIndex() As Integer
+            Return GetDataSourceRowIndex(FocusedRowHandle)
+        End Function
+
+        Public Sub Focus()
+            Dgv?.Focus()
+        End Sub
+
+        Public Function ValidateEditor() As Boolean
+            Return PostEditor()
+        End Function
+
+        Public Sub ClearGrouping()
+            For Each c In Columns
+                c.GroupIndex = -1
+            Next
+        End Sub
+
+        Public Sub ShowUnboundExpressionEditor(column As GridColumn)
+        End Sub
+
+        ''' <summary>Takes over the columns and options of another view.</summary>
+        Public Sub Assign(source As GridView, copyEvents As Boolean)
+            Columns.Clear()
+            For Each c In source.Columns
+                Dim n As New GridColumn With {.FieldName = c.FieldName, .Name = c.Name, .Caption = c.Caption, .Width = c.Width, .ColumnEdit = c.ColumnEdit}
+                Columns.Add(n)
+                n.VisibleIndex = c.VisibleIndex
+            Next
+        End Sub
+
+        Public Sub SaveLayoutToStream(stream As IO.Stream)
+            LayoutTable().WriteXml(stream, XmlWriteMode.WriteSchema)
+        End Sub
+
+        Public Sub SaveLayoutToStream(stream As IO.Stream, options As OptionsLayoutBase)
+            SaveLayoutToStream(stream)
+        End Sub
+
+        Public Sub RestoreLayoutFromStream(stream As IO.Stream)
+            If stream Is Nothing Then Return
+            Dim t As New DataTable()
+            t.ReadXml(stream)
+            ApplyLayout(t)
+        End Sub
+
+        Public Sub RestoreLayoutFromStream(stream As IO.Stream, options As OptionsLayoutBase)
+            RestoreLayoutFromStream(stream)
+        End Sub
+
+        ''' <summary>Saves the columns' order, width and visibility.</summary>
+        Public Sub SaveLayoutToXml(path As String)
+            LayoutTable().WriteXml(path, XmlWriteMode.WriteSchema)
+        End Sub
+
+        Private Function LayoutTable() As DataTable
+            Dim t As New DataTable("Layout")
+            t.Columns.Add("FieldName") : t.Columns.Add("VisibleIndex", GetType(Integer)) : t.Columns.Add("Width", GetType(Integer))
+            For Each c In Columns
+                t.Rows.Add(c.FieldName, c.VisibleIndex, c.Width)
+            Next
+            Return t
+        End Function
+
+        Public Sub RestoreLayoutFromXml(path As String)
+            If Not IO.File.Exists(path) Then Return
+            Dim t As New DataTable()
+            t.ReadXml(path)
+            ApplyLayout(t)
+        End Sub
+
+        Private Sub ApplyLayout(t As DataTable)
+            If Not t.Columns.Contains("FieldName") Then Return
+            For Each r As DataRow In t.Rows
+                Dim c = Columns.ColumnByFieldName(Convert.ToString(r("FieldName")))
+                If c Is Nothing Then Continue For
+                c.VisibleIndex = CInt(r("VisibleIndex"))
+                c.Width = CInt(r("Width"))
+            Next
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraGrid.Views.Base
+    ''' <summary>The filter of a view; Clear removes it.</summary>
+    Public Class ViewFilter
+        Private ReadOnly _view As ColumnView
+        Public Sub New(view As ColumnView)
+            _view = view
+        End Sub
+        Public Sub Clear()
+            _view.ActiveFilterString = ""
+        End Sub
+        Public ReadOnly Property IsEmpty As Boolean
+            Get
+                Return _view.ActiveFilterString = ""
+            End Get
+        End Property
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
+    Public Enum GridHitTest
+        None
+        Row
+        RowCell
+        RowIndicator
+        Column
+        ColumnButton
+        ColumnEdge
+        ColumnPanel
+        GroupPanel
+        EmptyRow
+        Footer
+        RowFooter
+        FilterPanel
+        VScrollBar
+        HScrollBar
+    End Enum
+
+    ''' <summary>What is under a point of a grid view.</summary>
+    Public Class GridHitInfo
+        Public Property HitTest As GridHitTest
+        Public Property RowHandle As Integer = GridControlRows.InvalidRowHandle
+        Public Property Column As GridColumn
+        Public Property HitPoint As Point
+        Public ReadOnly Property InRow As Boolean
+            Get
+                Return HitTest = GridHitTest.Row OrElse HitTest = GridHitTest.RowCell OrElse HitTest = GridHitTest.RowIndicator
+            End Get
+        End Property
+        Public ReadOnly Property InColumn As Boolean
+            Get
+                Return HitTest = GridHitTest.Column
+            End Get
+        End Property
+        Public ReadOnly Property InColumnPanel As Boolean
+            Get
+                Return HitTest = GridHitTest.Column OrElse HitTest = GridHitTest.ColumnPanel
+            End Get
+        End Property
+        Public ReadOnly Property IsValid As Boolean
+            Get
+                Return HitTest <> GridHitTest.None
+            End Get
+        End Property
+    End Class
+
+    Public Enum ScrollBarPresence
+        Hidden
+        Visible
+    End Enum
+
+    ''' <summary>Layout facts of a grid view.</summary>
+    Public Class GridViewInfo
+        Private ReadOnly _view As GridView
+        Public Sub New(view As GridView)
+            _view = view
+        End Sub
+        Public ReadOnly Property View As GridView
+            Get
+                Return _view
+            End Get
+        End Property
+        Public ReadOnly Property VScrollBarPresence As ScrollBarPresence
+            Get
+                Dim dgv = _view.Dgv
+                If dgv Is Nothing Then Return ScrollBarPresence.Hidden
+                Return If(dgv.DisplayedRowCount(False) < dgv.RowCount, ScrollBarPresence.Visible, ScrollBarPresence.Hidden)
+            End Get
+        End Property
+    End Class
+
+    Public Class GridViewRects
+        Public Property Bounds As Rectangle
+        Public Property Rows As Rectangle
+    End Class
+End Namespace
