@@ -125,4 +125,25 @@ Public Class ActionAudit
     End Function
 
 
+    ' Joined from the other ActionAudit version (ActionAudit.vb): LDToolBar attaches it to each screen's closing.
+    Public Sub frm_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs)
+        ' Detached first so the handler runs once per form.
+        RemoveHandler TryCast(sender, Form).FormClosing, AddressOf Instance.frm_FormClosing
+        Dim mnuparent As Object = Nothing
+        If TypeOf sender Is FrmCore Then
+            mnuparent = TryCast(sender, FrmCore).mnuBarAutomate.mnuParentFrm
+        ElseIf TypeOf sender Is IMenuDetails Then
+            mnuparent = TryCast(sender, IMenuDetails).Menu
+        End If
+        If mnuparent IsNot Nothing Then
+            ' Exit is recorded only for menus registered in BarManagerList. The handler and the
+            ' entry are then removed, so later clicks are not audited for that menu.
+            If BarManagerList.Contains(mnuparent) Then
+                Dim barmgr As DevExpress.XtraBars.BarManager = BarManagerList(mnuparent)
+                Instance.RegisterAction(UserAction.Exit, mnuparent)
+                RemoveHandler barmgr.ItemClick, AddressOf Instance.BarMgrOperation_ItemClick
+                BarManagerList.Remove(mnuparent)
+            End If
+        End If
+    End Sub
 End Class

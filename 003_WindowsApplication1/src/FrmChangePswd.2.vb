@@ -5,6 +5,23 @@ Public Class FrmChangePswd
 
 #Region "Declarations"
 
+    ' The designer's fields, joined from the other designer (FrmChangePswd.designer.vb): this version's
+    ' designer, FrmChangePswd.2.Designer.vb, builds these controls but does not declare them.
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents ctxtOldPassword As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cmdChange As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ctxtNewPassword As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNORBENOCityName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtConfirmPassword As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents DxErrorProvider1 As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents DxValidationProvider1 As DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grpChangePassword As DevExpress.XtraEditors.GroupControl
+
     Private clsconnect As LDconnection
     Private moLdcommFunc As New LDcommonFunctions
     Private IsExiting As Boolean

@@ -13,6 +13,34 @@ Partial Public Class FrmCore
     Private CheckedComboFirmNo As DevExpress.XtraEditors.CheckedComboBoxEdit = Nothing
     Private IsDataLoading As Boolean = False
 
+    ' Joined from the other FrmCore version (FrmCore.vb): the fields, the event and the grid handler this
+    ' version uses.
+    Public moCcmValidation As clsValidate = Nothing
+    Public moCcmTooltip As CCMToolTipCtrl = Nothing
+    Public moClsControlInfo As ClsControlInfo = Nothing
+    Public moCodeExistStruct As CodeExistStructure = Nothing
+    Public mCucat As String = String.Empty
+    Public moDataTable As System.Data.DataTable = Nothing
+    Public moNavDataTable As System.Data.DataTable = Nothing
+    Private mbRefreshAllDataGrid As Boolean = False
+    Public TxtCode As DevExpress.XtraEditors.TextEdit = Nothing
+    Public TxtName As DevExpress.XtraEditors.TextEdit = Nothing
+    Public RepChkEdit As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit = Nothing
+    Public mbTreatCharAsValid As Boolean = False
+    Public mbApplyCDSLColIndex As Boolean = True
+    Public mnPosition As Integer = 0
+
+    Public Event FormCleared()
+
+    Sub grVWAllData_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
+        If mbRefreshAllDataGrid Then Exit Sub
+        If e.FocusedRowHandle < 0 Then Exit Sub
+        If grVWAllData.GetFocusedDataRow Is Nothing Then Exit Sub
+        RemoveHandler mnuBarAutomate.DNFillDisplay.PositionChanged, AddressOf mnuBarAutomate.DNFillDisplay_PositionChanged
+        FocusRowChanged(e)
+        AddHandler mnuBarAutomate.DNFillDisplay.PositionChanged, AddressOf mnuBarAutomate.DNFillDisplay_PositionChanged
+    End Sub
+
     Sub New()
         ' This call is required by the designer.
         WaitForm.Instance("Loading...", Me) = True

@@ -284,7 +284,7 @@ Public Class FrmDpBase
         'Adding some code to go to same form of other DB while switching from LS to CDSL
 
         If Not Me.GetType().Name.Equals(moCCMDP.GetCurrentDpForm().Name) Then
-            lFrm = My.Forms.frmMenu.CheckFormOpen(CType(moCCMDP.GetCurrentDpForm(), System.Type), Nothing, Nothing, Nothing, New CCMDPBase.DpDetail(CType(pNewDp, CCMDPBase.Depository)))
+            lFrm = My.Forms.frmMenu.CheckFormOpen(CType(moCCMDP.GetCurrentDpForm(), System.Type), Nothing, Nothing, Nothing, New Object() {New CCMDPBase.DpDetail(CType(pNewDp, CCMDPBase.Depository))})
             Me.Close()
         Else
             lFrm = Me

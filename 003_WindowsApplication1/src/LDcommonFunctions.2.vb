@@ -371,6 +371,23 @@ Partial Public Class LDcommonFunctions
         End Try
     End Sub
 
+    ' Joined from the other LDcommonFunctions version: RemoveMenu's flags.
+    Const MF_BYPOSITION As Integer = &H400
+    Const MF_REMOVE As Integer = &H1000
+
+    ''' <summary>
+    ''' Click on a skin in the gallery: applies it and keeps its name for the next start, as
+    ''' LD_SkinMenu_Click does for the menu items.
+    ''' </summary>
+    Private Sub LD_SkinMenu_Click_New(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Ribbon.GalleryItemClickEventArgs)
+        Try
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName = e.Item.Caption
+            SaveSetting(Application.ProductName, "ChangeSkin", "SkinName", e.Item.Caption)
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Click Event For Look and feel
     ''' </summary>

@@ -18,6 +18,16 @@ Module ModBranchDataCall
     Public loLogindet As LoginDetails = Nothing
 
     ''' <summary>
+    ''' The service opens the database with the connection string each call brings: the logged-in
+    ''' user's own, as ErrorManager builds it.
+    ''' </summary>
+    Private ReadOnly Property BranchConnString As String
+        Get
+            Return "User Id=" & gcUserId & ";Password=" & gcUserPass & ";Data Source=" & gcDataString(0) & ";Pooling=FALSE;"
+        End Get
+    End Property
+
+    ''' <summary>
     ''' Builds a service client from the credentials and URI, then logs in through it. The result is
     ''' the login outcome, with the service's message in pcErrorMessage.
     ''' </summary>
@@ -62,12 +72,12 @@ Module ModBranchDataCall
 
     Friend Function Branch_LD_Execute(p_SQL As String) As String
         CheckCommunicationStatus()
-        Return ServiceEndpoint.CCMServiceClient.ExecuteQuery(p_SQL)
+        Return ServiceEndpoint.CCMServiceClient.ExecuteQuery(p_SQL, BranchConnString)
     End Function
 
     Friend Function Branch_LD_Scalar(p_SQL As String) As String
         CheckCommunicationStatus()
-        Return ServiceEndpoint.CCMServiceClient.ExecuteScalar(p_SQL)
+        Return ServiceEndpoint.CCMServiceClient.ExecuteScalar(p_SQL, BranchConnString)
     End Function
 
     ''' <summary>
@@ -78,7 +88,7 @@ Module ModBranchDataCall
         Using client As New System.Net.WebClient()
             client.UploadFile(ServiceEndpoint.CCMServiceFileUploadUri, FileFullname)
         End Using
-        Return ServiceEndpoint.CCMServiceClient.ExecuteQueryBlob(p_SQL, parameterName, FileFullname)
+        Return ServiceEndpoint.CCMServiceClient.ExecuteQueryBlob(p_SQL, parameterName, FileFullname, BranchConnString)
 
     End Function
 
@@ -116,7 +126,7 @@ Module ModBranchDataCall
         Dim loZipFileOpClient As ZipFileOperation_Client
         Dim ldsTempDs As Data.DataSet
         CheckCommunicationStatus()
-        loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataSet(p_Records, p_Errormessage)
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataSet(p_Records, p_Errormessage, BranchConnString)
         ' This uses the same "99" success rule as Branch_LD_DataTable, but a failure here returns
         ' Nothing without writing a log entry.
         If p_Errormessage.Substring(0, 2) <> "99" Then
@@ -137,7 +147,7 @@ Module ModBranchDataCall
 
     Friend Function Branch_LD_ExecProcedure(p_SPName As String, p_Parameter As ArrayList, p_CalledFrom As Long) As String
         CheckCommunicationStatus()
-        Return ServiceEndpoint.CCMServiceClient.ExecuteProcedure(p_SPName, p_Parameter, p_CalledFrom)
+        Return ServiceEndpoint.CCMServiceClient.ExecuteProcedure(p_SPName, p_Parameter, p_CalledFrom, BranchConnString)
     End Function
 
     Friend Function Branch_LD_ExecProcedureTemp(p_SPName As String, p_Parameter As ArrayList, p_CalledFrom As Long, pTempTables As ArrayList, ByRef pcErrMessage As String) As DataSet
@@ -147,7 +157,7 @@ Module ModBranchDataCall
         Dim loZipFileOpClient As ZipFileOperation_Client
 
         CheckCommunicationStatus()
-        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, pTempTables, pcErrMessage)
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, pTempTables, pcErrMessage, BranchConnString)
 
         ' Codes 99, 97, 96 and 95 all carry a result to unpack. Any other code returns Nothing.
         If pcErrMessage.ToString.Substring(0, 2) = "99" Or pcErrMessage.ToString.Substring(0, 2) = "97" Or pcErrMessage.ToString.Substring(0, 2) = "96" Or pcErrMessage.ToString.Substring(0, 2) = "95" Then

@@ -36,22 +36,22 @@ Friend Class RoleOperation
         Dim lcRole As String = String.Empty
         Dim lcMsg As String = " User not Authorised " & vbCrLf
         Select Case pRoleToVerify
-            Case CCMRole.Roles.AddRole
+            Case CCMRole.Roles.Add
                 lcRole = moCcmRole.AddRoleName
                 lcMsg = lcMsg & "    for Adding Data."
-            Case CCMRole.Roles.EditRole
+            Case CCMRole.Roles.Edit
                 lcRole = moCcmRole.EditRoleName
                 lcMsg = lcMsg & "    for Editing Data."
-            Case CCMRole.Roles.DeleteRole
+            Case CCMRole.Roles.Delete
                 lcRole = moCcmRole.DeleteRoleName
                 lcMsg = lcMsg & "    for Deleting Data."
-            Case CCMRole.Roles.ExcelRole
+            Case CCMRole.Roles.Excel
                 lcRole = moCcmRole.ExcelRoleName
                 lcMsg = lcMsg & "  for Exporting Excel."
-            Case CCMRole.Roles.PrintScreenRole
+            Case CCMRole.Roles.PrintScreen
                 lcRole = moCcmRole.PrintScreenRoleName
                 lcMsg = lcMsg & "  for Taking Printscreen."
-            Case CCMRole.Roles.ExportRole
+            Case CCMRole.Roles.Export
                 lcRole = moCcmRole.ExportRoleName
                 lcMsg = lcMsg & "  for Exporting Data."
         End Select

@@ -101,6 +101,8 @@ Partial Public Class frmLogin
     Private Const FE_FONTSMOOTHINGCLEARTYPE As Integer = 2
     Private Const FE_FONTSMOOTHINGSTANDARD As Integer = 1
     Private Const FE_FONTSMOOTHINGNONE As Integer = 0
+    ' The width of the "Release" label (LabelControl5), which ends where lblReleaseDate begins.
+    Private Const ReleaseLabelWidth As Integer = 44
 
     Private m_bLoginFailed As Boolean = False
 

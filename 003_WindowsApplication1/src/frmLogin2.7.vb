@@ -18,7 +18,7 @@ Imports System.ServiceModel
 ''' Connect logs in, loads company and parameter rows and validates the user. Closing with mExit
 ''' False opens frmMenu; closing with mExit True ends the application.
 ''' </summary>
-Public Class frmLogin2
+Partial Public Class frmLogin
 
     Inherits DevExpress.XtraEditors.XtraForm
     Dim mcQuery As String '' Declaration for Qurey String
@@ -50,7 +50,7 @@ Public Class frmLogin2
         Try
 
             oLoggedDetails.UserName = gcUserId
-            oLoggedDetails.LoginType = Ctrl_LoginType.LoginType
+            oLoggedDetails.LoginType = CtrlUCLoginType.LoginType
 
             oXmlOpr.CreateFile(oLoggedDetails, SerialFileName)
 
@@ -81,7 +81,7 @@ Public Class frmLogin2
 
                 Me.ctxtUser.Text = oLoggedDetails.UserName
                 gcUserId = oLoggedDetails.UserName
-                Ctrl_LoginType.LoginType = oLoggedDetails.LoginType
+                CtrlUCLoginType.LoginType = oLoggedDetails.LoginType
 
             End If
 
@@ -131,10 +131,10 @@ Public Class frmLogin2
         End If
 
         ' Item1 is the message and Item2 tells whether the login type is valid.
-        Dim vMessage As Tuple(Of String, Boolean) = Ctrl_LoginType.ValidateLoginType()
+        Dim vMessage As Tuple(Of String, Boolean) = CtrlUCLoginType.ValidateLoginType()
 
         If Not vMessage.Item2 Then
-            moCcmToolTip.ShowToolTip(Ctrl_LoginType, vMessage.Item1, SystemIcons.Information.ToBitmap(), DevExpress.Utils.ToolTipLocation.LeftCenter, True)
+            moCcmToolTip.ShowToolTip(CtrlUCLoginType, vMessage.Item1, SystemIcons.Information.ToBitmap(), DevExpress.Utils.ToolTipLocation.LeftCenter, True)
             Return False
         End If
 
@@ -395,7 +395,7 @@ Public Class frmLogin2
     ''' operator check, reads the output folder and profile logins, marks the login and checks trial
     ''' and session rules.
     ''' </summary>
-    Private Function AfterConnectValidate() As Boolean
+    Public Function AfterConnectValidate() As Boolean
 
         Dim Str_User As String = String.Empty
 
@@ -610,7 +610,7 @@ Public Class frmLogin2
                 ' with the database text.
                 Me.tabctrlLogin.SelectedTabPage = Me.tbpageDisclaimer
                 Me.chkReadCondition.Checked = True
-                Ctrl_LoginType.ReadOnly_Type = False
+                CtrlUCLoginType.ReadOnly_Type = False
                 Me.richeditSecurity.HtmlText = My.Resources.SecurityDisclaimer1
             End If
         Else
@@ -621,7 +621,7 @@ Public Class frmLogin2
         ' A configured service address replaces the designer placeholder in the login-type
         ' control.
         If Not String.IsNullOrEmpty(ServiceEndpoint.CCMServiceUri) Then
-            Ctrl_LoginType.ServiceUri = ServiceEndpoint.CCMServiceUri
+            CtrlUCLoginType.ServiceUri = ServiceEndpoint.CCMServiceUri
         End If
 
 
@@ -638,12 +638,47 @@ Public Class frmLogin2
 
     Sub btnConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConnect.Click
 
+        Try
+
+            If Not OnConnect() Then
+                Exit Sub
+            End If
+
+            If Not AfterConnectValidate() Then
+                WaitForm.Instance("Loading...", Nothing) = False
+                Exit Sub
+            End If
+
+            SerialiseLoggedDetails()
+
+            WaitForm.Instance("Loading...", Nothing) = False
+
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Connects with the user and password (the relogin passes them in) and loads the company and
+    ''' parameter rows. AfterConnectValidate runs after it.
+    ''' </summary>
+    Public Function OnConnect(Optional ByVal DoExit As Boolean = False, Optional ByVal username As String = Nothing, Optional ByVal Pwd As String = Nothing, Optional ByVal Firm As String = Nothing) As Boolean
+
         Dim lcErrmsg As String
 
         Try
 
+            ' The relogin brings the user, the password and (through MainRelogin) the login type.
+            If username IsNot Nothing Then
+                ctxtUser.Text = username
+                CtrlUCLoginType.LoginType = gLoginType
+            End If
+            If Pwd IsNot Nothing Then cTxtPassword.Text = Pwd
+
             If Not ValidateOnConnect() Then
-                Exit Sub
+                Return False
             End If
 
             ' The loop repeats only after a password-expiry answer, retrying with pnewpsw. "99"
@@ -654,7 +689,7 @@ Public Class frmLogin2
                 ' A wait form is shown while connecting.
                 WaitForm.Instance("Connecting...", Nothing) = True
 
-                gLoginType = CType(Ctrl_LoginType.LoginType, LoginType)
+                gLoginType = CType(CtrlUCLoginType.LoginType, LoginType)
 
                 ' The result is kept in lcprConnection, which AfterConnectValidate branches on.
                 lcprConnection = LD_Connect(Me.ctxtUser.Text, Me.cTxtPassword.Text, gcDataString(0), lcErrmsg)
@@ -670,7 +705,7 @@ Public Class frmLogin2
                         Errormessage(lcErrmsg)
                         ZensatroShowMessage(gcErrorMessage, "Centralised Client Management", MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
                         Me.Cursor = Cursors.Arrow
-                        Exit Sub
+                        Return False
                     End If
 
                 Else
@@ -690,31 +725,25 @@ Public Class frmLogin2
             If Not SetCompAndParamDetails() Then
                 mExit = True
                 WaitForm.Instance("Loading...", Nothing) = False
-                Exit Sub
+                Return False
             Else
                 mExit = False
             End If
 
             If Not MatchCompanyCode() Then
                 WaitForm.Instance("Loading...", Nothing) = False
-                Exit Sub
+                Return False
             End If
 
-            If Not AfterConnectValidate() Then
-                WaitForm.Instance("Loading...", Nothing) = False
-                Exit Sub
-            End If
-
-            SerialiseLoggedDetails()
-
-            WaitForm.Instance("Loading...", Nothing) = False
+            Return True
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+            Return False
 
         End Try
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' mExit decides between opening the menu and ending the application.
@@ -748,6 +777,14 @@ Public Class frmLogin2
             btnConnect_Click(sender, e)
         End If
     End Sub
+
+    ''' <summary>
+    ''' The Load work without showing the form; frmMenu's relogin calls it.
+    ''' </summary>
+    Public Function OnLoginLoad() As Boolean
+        frmLogOn_Load(Me, EventArgs.Empty)
+        Return Not mExit
+    End Function
 
     Private Sub frmLogOn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

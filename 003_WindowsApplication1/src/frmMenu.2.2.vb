@@ -10,8 +10,10 @@ Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
     'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
 #Region "Private_variables"
+    Public ntmcount As Integer = 0
     Dim moldconnfunctions As New LDToolBar
     Private mlodatatable As New DataTable
     Private WithEvents moContextMenuStrip As New ContextMenuStrip
@@ -19,6 +21,15 @@ Partial Public Class frmMenu
     Dim mcThreadMsg As String = ""
     Dim mcThreadErrmsg As String = ""
     Dim mnTileCoun As Integer = 0
+    ' Joined from frmMenu.32.vb, a piece of the other frmMenu version.
+    Private _inactiveTimeRetriever As cIdleTimeStool
+    Dim mcSourceFile As String
+    Dim mcTargetFile As String
+    Dim mErrorFile As String
+    Private _LastSuccessfulLogIn As String
+    Private _LastSuccessfulLogout As String
+    Private _LastUnSuccessfulLogIn As String
+    Private _UnSuccessfulLogInAttempts As String
 #End Region
 
     Public Sub New()

@@ -58,7 +58,6 @@ Partial Public Class frmMenu
                 End
             End If
 
-
             Cursor = Cursors.Arrow 'bug 207
             Me.Text += gCompanyinfo(1)
             PicApexLogo.SendToBack()
@@ -116,7 +115,6 @@ Partial Public Class frmMenu
             baritemutilastlogin.Visibility = IIf(gCompanyinfo(16) = "0002", BarItemVisibility.Always, BarItemVisibility.Never)
             mnuexpnsdlmodclpoa.Visibility = BarItemVisibility.Always
             mnuutireport2.Visibility = IIf(gCompanyinfo(16) = "0002", BarItemVisibility.Always, BarItemVisibility.Never)
-
 
             ' The comparison uses the client's local date, not gcCurrentdate. Once that date
             ' passes the cutoff, the item is hidden for the whole session.
@@ -223,281 +221,19 @@ Partial Public Class frmMenu
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Each master screen follows the same steps: MainformDisplay, show the form as an MDI child of
-    ''' this window, then disable the menu item. Disabling the item stops further clicks from
-    ''' showing the form again.
-    ''' </summary>
-    Private Sub mnuNorbenoRegion_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoRegion.ItemClick
-        MainformDisplay()
-        frmNORBENORegionMast.MdiParent = Me
-        frmNORBENORegionMast.Show()
-        Me.mnuNorbenoRegion.Enabled = False
-    End Sub
-    Private Sub mnuagent_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuagent.ItemClick
-        MainformDisplay()
-        FrmAgentMaster.MdiParent = Me
-        FrmAgentMaster.Show()
-        Me.mnuagent.Enabled = False
-    End Sub
-
-    Private Sub mnuEmployee_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEmployee.ItemClick
-        MainformDisplay()
-        frmEmployee.MdiParent = Me
-        frmEmployee.Show()
-        Me.mnuEmployee.Enabled = False
-    End Sub
     'Note:- Bug-5330
-    Private Sub MastInfo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MastInfo.ItemClick
-        '' check LdSchil dll for BUG-5791
-        'Bug 5946
-        If gCompanyinfo(16) = "0035" Then
-            ' For company code "0035" the client master needs LdSchil.dll in the startup folder. A
-            ' missing file stops here, before any item is disabled.
-            If Not File.Exists(Application.StartupPath & "\LdSchil.dll") Then
-                XtraMessageBox.Show("LdSchil dll Not Found,Please update ", Me.Text)
-                Exit Sub
-            End If
-        End If
-        'Bug 5946
-        If lcCheckConnect = "Y" Then
-            ' These globals are set before the form is shown. When lcCheckConnect is not "Y", a
-            ' click does nothing at all.
-            pCalledFromQuickSearch = False
-            gcClmastOption = "MasterInfo"
-            MainformDisplay()
-            MastInfo.Enabled = False
-            'Bug-6168 disable retransmit button 
-            Me.Clientinfoforretransmit.Enabled = False
-            FrmClientMaster_New.MdiParent = Me
-            FrmClientMaster_New.Show()
-        End If
-    End Sub
     ' added for BUG-1390 
-    Private Sub mnuNorbenoDSA_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDSA.ItemClick
-        MainformDisplay()
-        frmidbidsamast.MdiParent = Me
-        frmidbidsamast.Show()
-        Me.mnuNorbenoDSA.Enabled = False
-    End Sub
     ' added for BUG-1394 
-    Private Sub mnuNorbenoDST_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDST.ItemClick
-        MainformDisplay()
-        frmidbidstmast.MdiParent = Me
-        frmidbidstmast.Show()
-        Me.mnuNorbenoDST.Enabled = False
-    End Sub
     'Bug-2094
-    Private Sub mnudocmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudocmaster.ItemClick
-        MainformDisplay()
-        frmCmMaster.MdiParent = Me
-        frmCmMaster.Show()
-        Me.mnudocmaster.Enabled = False
-    End Sub
-    Private Sub mnudocproofmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudocproofmaster.ItemClick
-        MainformDisplay()
-        frmCmProofMaster.MdiParent = Me
-        frmCmProofMaster.Show()
-        Me.mnudocproofmaster.Enabled = False
-    End Sub
-    Private Sub mnuidbisourcebankbranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebankbranch.ItemClick
-        MainformDisplay()
-        frmidbisourcebkbrmast.MdiParent = Me
-        frmidbisourcebkbrmast.Show()
-        Me.mnuidbisourcebankbranch.Enabled = False
-    End Sub
-    Private Sub mnuidbisourcebank_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebank.ItemClick
-        MainformDisplay()
-        frmIdbibankmast.MdiParent = Me
-        frmIdbibankmast.Show()
-        Me.mnuidbisourcebank.Enabled = False
-    End Sub
-    Private Sub mnuidbisourcebranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebranch.ItemClick
-        MainformDisplay()
-        frmidbisourcebrmast.MdiParent = Me
-        frmidbisourcebrmast.Show()
-        Me.mnuidbisourcebranch.Enabled = False
-    End Sub
-    Private Sub mnuNSDLFamily_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlfamily.ItemClick
-        MainformDisplay()
-        ' NSDL and CDSL use the same form class and differ only in the DpDetail they are given.
-        ' Each click builds a new instance, unlike the default-instance forms above.
-        Dim Frm As New FrmCDSLFamilymaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL))
-        Frm.MdiParent = Me
-        Frm.Show()
-        Me.mnunsdlfamily.Enabled = False
-    End Sub
-    Private Sub mnuCDSLFamily_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLFamily.ItemClick
-        MainformDisplay()
-        Dim Frm As New FrmCDSLFamilymaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.CDSL))
-        Frm.MdiParent = Me
-        Frm.Show()
-        Me.mnuCDSLFamily.Enabled = False
-    End Sub
 
-    Private Sub mnuNSDLBranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlbranch.ItemClick
-        MainformDisplay()
-        Dim Frm As New FrmCDSLBranchMaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL))
-        Frm.MdiParent = Me
-        Frm.Show()
-        Me.mnunsdlbranch.Enabled = False
-    End Sub
-    Private Sub mnuCDSLBranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLBranch.ItemClick
-        MainformDisplay()
-        Dim Frm As New FrmCDSLBranchMaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.CDSL))
-        Frm.MdiParent = Me
-        Frm.Show()
-        Me.mnuCDSLBranch.Enabled = False
-    End Sub
     'Note:-Bug-5271
-    Private Sub mIntroducer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mIntroducer.ItemClick
-        MainformDisplay()
-        frmIntroducerInfo.MdiParent = Me
-        frmIntroducerInfo.Show()
-        mIntroducer.Enabled = False
-    End Sub
 
     '' Bug-9263
-    Private Sub mnuNorbenoFranchisee_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoFranchisee.ItemClick
-        MainformDisplay()
-        frmidbifranchiseemast.MdiParent = Me
-        frmidbifranchiseemast.Show()
-        Me.mnuNorbenoFranchisee.Enabled = False
-    End Sub
     '' Bug-9258
-    Private Sub mnuNorbenoProfile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoProfile.ItemClick
-        MainformDisplay()
-        frmidbiprofilemast.MdiParent = Me
-        frmidbiprofilemast.Show()
-        Me.mnuNorbenoProfile.Enabled = False
-    End Sub
     'Note:- Bug-5271
-    Private Sub mnureason_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnureason.ItemClick
-        MainformDisplay()
-        frmRejReasonMaster.MdiParent = Me
-        frmRejReasonMaster.Show()
-        Me.mnureason.Enabled = False
-    End Sub
     ''Added for Bug-18501
-    Private Sub mnuidbiagentcategory_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbiagentcategory.ItemClick
-        MainformDisplay()
-        frmidbiagentcatagmast.MdiParent = Me
-        frmidbiagentcatagmast.Show()
-        Me.mnuidbiagentcategory.Enabled = False
-    End Sub
-    Private Sub mnuNorbenoCity_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoCity.ItemClick
-        MainformDisplay()
-        frmidbicitymast.MdiParent = Me
-        frmidbicitymast.Show()
-        Me.mnuNorbenoCity.Enabled = False
-    End Sub
-    Private Sub mnuNorbenoICMSDst_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoICMSDst.ItemClick
-        MainformDisplay()
-        frmidbiicmsdstmast.MdiParent = Me
-        frmidbiicmsdstmast.Show()
-        Me.mnuNorbenoICMSDst.Enabled = False
-    End Sub
-    Private Sub mnuNorbenoTeamLeaderAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamLeaderAgent.ItemClick
-        MainformDisplay()
-        frmidbiteamleaderagentmast.MdiParent = Me
-        frmidbiteamleaderagentmast.Show()
-        Me.mnuNorbenoTeamLeaderAgent.Enabled = False
-    End Sub
-    Private Sub mnuuticitymast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuuticitymast.ItemClick
-        MainformDisplay()
-        frmUtiCityMast.MdiParent = Me
-        frmUtiCityMast.Show()
-        Me.mnuuticitymast.Enabled = False
-    End Sub
-    Private Sub mnuutistatemaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutistatemaster.ItemClick
-        MainformDisplay()
-        frmUtiStateMast.MdiParent = Me
-        frmUtiStateMast.Show()
-        Me.mnuutistatemaster.Enabled = False
-    End Sub
-    Private Sub mnuuticountrymaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuuticountrymaster.ItemClick
-        MainformDisplay()
-        frmUtiCountryMast.MdiParent = Me
-        frmUtiCountryMast.Show()
-        Me.mnuuticountrymaster.Enabled = False
-    End Sub
 
-    Private Sub mnuBank_ItemClick(ByVal sender As System.Object,
-                                  ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBank.ItemClick
-        ''rights
-        Dim lcMenuName As String = "Importmicrdetails"
-        Dim lcMenuCaption As String = "MICR-BankDetails"
-        ' Checkrole is keyed by both the menu name and the caption. When it refuses, nothing is
-        ' shown and no item is disabled.
-        If Not Checkrole(lcMenuName, lcMenuCaption) Then ' gdvrights is false so exit the function
-            Exit Sub
-        End If
-        ''rights
-        MainformDisplay()
-        frmImpData.MdiParent = Me
-        'Bug-3114
-        frmImpData.pcImpexpOption = "MICR-BankDetails(UTI)"
-        frmImpData.Show()
-        Me.mnuBank.Enabled = False
-    End Sub
     '' BUG.8509
-    Private Sub mnuNorbenoTeamleaderdst_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamleaderdst.ItemClick
-        MainformDisplay()
-        frmidbiteamleaderdstmast.MdiParent = Me
-        frmidbiteamleaderdstmast.Show()
-        Me.mnuNorbenoTeamleaderdst.Enabled = False
-    End Sub
     'BUG-8509
-    Private Sub mnuNorbenoAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoAgent.ItemClick
-        MainformDisplay()
-        frmidbiagentmast.MdiParent = Me
-        frmidbiagentmast.Show()
-        Me.mnuNorbenoAgent.Enabled = False
-    End Sub
-    Private Sub mnuNorbenoDealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDealer.ItemClick
-        MainformDisplay()
-        frmidbidealermast.MdiParent = Me
-        frmidbidealermast.Show()
-        Me.mnuNorbenoDealer.Enabled = False
-    End Sub
-    Private Sub mnuutioccupation_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutioccupation.ItemClick
-        MainformDisplay()
-        frmUtiOccuMast.MdiParent = Me
-        frmUtiOccuMast.Show()
-        Me.mnuutioccupation.Enabled = False
-    End Sub
-    Private Sub mnuNorbenoState_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoState.ItemClick
-        MainformDisplay()
-        frmNORBENOStateMast.MdiParent = Me
-        frmNORBENOStateMast.Show()
-        Me.mnuNorbenoState.Enabled = False
-    End Sub
-
-    Private Sub ProfileInfo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ProfileInfo.ItemClick
-        MainformDisplay()
-        frmProfileSetting.MdiParent = Me
-        frmProfileSetting.Show()
-        Me.ProfileInfo.Enabled = False
-    End Sub
-    Private Sub mnCompany_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnCompany.ItemClick
-        ' The company, parameter, mandatory and reset-display items are disabled together, so only
-        ' one of these screens can be opened from the menu. MainformDisplay is not called here.
-        Me.mnucompparameter.Enabled = False
-        Me.mnumandatory.Enabled = False
-        Me.mnuResetDisplay.Enabled = False
-        frmCompany.MdiParent = Me
-        frmCompany.Show()
-        Me.mnCompany.Enabled = False
-    End Sub
-    Private Sub mnucompparameter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucompparameter.ItemClick
-        ' This mirrors mnCompany_ItemClick: the same group of items is disabled, with the
-        ' parameter screen in place of the company screen.
-        Me.mnCompany.Enabled = False
-        Me.mnumandatory.Enabled = False
-        Me.mnuResetDisplay.Enabled = False
-        frmParameter.MdiParent = Me
-        frmParameter.Show()
-        Me.mnucompparameter.Enabled = False
-    End Sub
 
 End Class

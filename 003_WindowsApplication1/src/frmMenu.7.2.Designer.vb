@@ -226,7 +226,7 @@ Partial Class frmMenu
         linksaditem14 = Me.mnurptStockHolding.LinksPersistInfo
 
         linksadd14 = New DevExpress.XtraBars.LinkPersistInfo(0) {}
-        linksadd14(0) = New DevExpress.XtraBars.LinkPersistInfo(Me.mnuRptSHCILUcc)
+        linksadd14(0) = New DevExpress.XtraBars.LinkPersistInfo(Me.mnuRptCALTENEXUcc)
 
         linksaditem14.AddRange(linksadd14)
 
@@ -235,13 +235,13 @@ Partial Class frmMenu
         Me.mnurptStockHolding.Name = "mnurptStockHolding"
 
         '
-        'mnuRptSHCILUcc
+        'mnuRptCALTENEXUcc
         '
-        Me.mnuRptSHCILUcc.Caption = "Common Report"
-        Me.mnuRptSHCILUcc.Id = 676
-        Me.mnuRptSHCILUcc.ItemAppearance.Normal.Font = New System.Drawing.Font("Bookman Old Style", 7.8!)
-        Me.mnuRptSHCILUcc.ItemAppearance.Normal.Options.UseFont = True
-        Me.mnuRptSHCILUcc.Name = "mnuRptSHCILUcc"
+        Me.mnuRptCALTENEXUcc.Caption = "Common Report"
+        Me.mnuRptCALTENEXUcc.Id = 676
+        Me.mnuRptCALTENEXUcc.ItemAppearance.Normal.Font = New System.Drawing.Font("Bookman Old Style", 7.8!)
+        Me.mnuRptCALTENEXUcc.ItemAppearance.Normal.Options.UseFont = True
+        Me.mnuRptCALTENEXUcc.Name = "mnuRptCALTENEXUcc"
 
         '
         'mnuRptuserLoginDetails

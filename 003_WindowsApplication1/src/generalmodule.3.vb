@@ -193,7 +193,7 @@ Partial Module generalmodule
 
             lcresult = ModDataCall.LD_ExecProcedure(lcprocedure, laiDetails, gcUserId, gcUserPass, gcDataString(0), 1L)
 
-            lcvalues = Split(lcresult, "~", , vbText)
+            lcvalues = Split(lcresult, "~", , vbTextCompare)
 
             ' A result starting with "99" means success, and field 1 is then the file name.
             ' Otherwise field 0, minus its two-character code, is the message to show. The result
@@ -250,7 +250,7 @@ Partial Module generalmodule
 
         lcresult = ModDataCall.LD_ExecProcedure(lcprocedure, laiDetails, gcUserId, gcUserPass, gcDataString(0), 1L)
 
-        lcvalues = Split(lcresult, "~", , vbText)
+        lcvalues = Split(lcresult, "~", , vbTextCompare)
 
         If Not lcresult.Substring(0, 2) = "99" Then
             XtraMessageBox.Show(lcvalues(0).Substring(2), "ZENSATRO - Excel " & 0)

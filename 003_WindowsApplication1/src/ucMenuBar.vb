@@ -240,7 +240,7 @@ Partial Public Class UCMenuBar
             CObj(Me.ParentForm).FocusGrvAllDataRow = True
 
             moLdcommFunc.LD_ClearControls(Me.ParentForm)
-            moLdcommFunc.LD_EnableChange(Me.ParentForm)
+            moLdcommFunc.LD_EnableChange(Me.ParentForm, False)
             moClsValidate.EnableMenu(brMainMenu, True, "Save")
             CObj(Me.ParentForm).FillDNFillDisplay()
             ' After a refresh the first row is displayed, keyed by its first column. An empty
@@ -299,7 +299,7 @@ Partial Public Class UCMenuBar
         moFrmParent = Me.ParentForm
         moLdcommFunc.LD_DisableCloseButton(Me.ParentForm.Handle)
         Me.ParentForm.Location = New Point(0, 0)
-        moLdcommFunc.LD_EnableChange(Me.ParentForm)
+        moLdcommFunc.LD_EnableChange(Me.ParentForm, False)
 
         AddMenu()                                                               ' ADD MENU AND TOOLS BAR
         moClsValidate.EnableMenu(brMainMenu, True, "Save")            'DISABLE SAVE MENU BAR
@@ -479,7 +479,7 @@ Partial Public Class UCMenuBar
 
             If Not _grConFirm Is Nothing Then
                 _grVwFirm = CType(_grConFirm.MainView, GridView)
-                Dim lInChk As Integer = TryCast(Me.ParentForm, FrmCore).mnGridInChk(_grVwFirm, "Select")
+                Dim lInChk As Integer = TryCast(Me.ParentForm, FrmCore).FirmCount(_grVwFirm, "Select")
                 ' Nothing is ticked, so the state goes back to SelectFirmToDelete. The next Delete
                 ' click then arrives here again instead of asking the delete question.
                 If lInChk = 0 Then

@@ -263,7 +263,7 @@ Namespace DataProxy
         End Function
         
         Public Function FtpDownloadFile(ByVal filepath As String, ByVal gcHostname As String, ByVal filename As String, ByVal gcFTPportnumber As String, ByVal gcFTPUserID As String, ByVal gcFTPUserpassword As String _
-                    , ByVal gbUsePassive As Boolean, ByVal gbkeepalive As Boolean, ByVal gcextrapath As String, ByVal p_usefilepath As Boolean) As Boolean Implements WindowsApplication1.DataProxy.IDataService.FtpDownloadFile
+                    , ByVal gbUsePassive As Boolean, ByVal gbkeepalive As Boolean, ByVal gcextrapath As String, Optional ByVal p_usefilepath As Boolean = False) As Boolean Implements WindowsApplication1.DataProxy.IDataService.FtpDownloadFile
             Return MyBase.Channel.FtpDownloadFile(filepath, gcHostname, filename, gcFTPportnumber, gcFTPUserID, gcFTPUserpassword, gbUsePassive, gbkeepalive, gcextrapath, p_usefilepath)
         End Function
         

@@ -144,7 +144,7 @@ Namespace DataProxy
         Function fngetwebresponseAsync(ByVal lcurl As String) As System.Threading.Tasks.Task(Of String)
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IDataService/FtpDownloadFile", ReplyAction:="http://tempuri.org/IDataService/FtpDownloadFileResponse")>  _
-        Function FtpDownloadFile(ByVal filepath As String, ByVal gcHostname As String, ByVal filename As String, ByVal gcFTPportnumber As String, ByVal gcFTPUserID As String, ByVal gcFTPUserpassword As String, ByVal gbUsePassive As Boolean, ByVal gbkeepalive As Boolean, ByVal gcextrapath As String, ByVal p_usefilepath As Boolean) As Boolean
+        Function FtpDownloadFile(ByVal filepath As String, ByVal gcHostname As String, ByVal filename As String, ByVal gcFTPportnumber As String, ByVal gcFTPUserID As String, ByVal gcFTPUserpassword As String, ByVal gbUsePassive As Boolean, ByVal gbkeepalive As Boolean, ByVal gcextrapath As String, Optional ByVal p_usefilepath As Boolean = False) As Boolean
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IDataService/FtpDownloadFile", ReplyAction:="http://tempuri.org/IDataService/FtpDownloadFileResponse")>  _
         Function FtpDownloadFileAsync(ByVal filepath As String, ByVal gcHostname As String, ByVal filename As String, ByVal gcFTPportnumber As String, ByVal gcFTPUserID As String, ByVal gcFTPUserpassword As String, ByVal gbUsePassive As Boolean, ByVal gbkeepalive As Boolean, ByVal gcextrapath As String, ByVal p_usefilepath As Boolean) As System.Threading.Tasks.Task(Of Boolean)

@@ -1,0 +1,50 @@
+''' <summary>
+''' The wait window the screens show while they work: WaitForm.Instance(caption, owner) = True shows it
+''' with the caption (a form passed first is taken as the owner), = False closes it. Read, Instance
+''' gives the window itself, whose SetLoadingMsg changes the caption.
+''' </summary>
+Public Class WaitForm
+    Inherits System.Windows.Forms.Form
+
+    Private Shared moWaitForm As WaitForm
+    Private ReadOnly lblCaption As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter}
+
+    Public Sub New()
+        FormBorderStyle = FormBorderStyle.FixedSingle
+        ControlBox = False
+        ShowInTaskbar = False
+        StartPosition = FormStartPosition.CenterScreen
+        Size = New Size(260, 80)
+        Controls.Add(lblCaption)
+    End Sub
+
+    Public WriteOnly Property SetLoadingMsg As String
+        Set(ByVal value As String)
+            lblCaption.Text = value
+            Refresh()
+        End Set
+    End Property
+
+    Public Shared Property Instance(Optional ByVal pCaption As Object = Nothing, Optional ByVal pOwner As Form = Nothing) As Object
+        Get
+            If moWaitForm Is Nothing OrElse moWaitForm.IsDisposed Then moWaitForm = New WaitForm
+            Return moWaitForm
+        End Get
+        Set(ByVal value As Object)
+            If TypeOf pCaption Is Form Then
+                pOwner = CType(pCaption, Form)
+                pCaption = Nothing
+            End If
+            If CBool(value) Then
+                If moWaitForm Is Nothing OrElse moWaitForm.IsDisposed Then moWaitForm = New WaitForm
+                moWaitForm.lblCaption.Text = If(pCaption Is Nothing, "Please wait...", CStr(pCaption))
+                moWaitForm.TopMost = True
+                moWaitForm.Show()
+                moWaitForm.Refresh()
+            ElseIf moWaitForm IsNot Nothing Then
+                moWaitForm.Close()
+                moWaitForm = Nothing
+            End If
+        End Set
+    End Property
+End Class

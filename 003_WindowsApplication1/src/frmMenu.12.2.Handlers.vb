@@ -1,0 +1,234 @@
+Option Compare Text
+
+Imports WindowsApplication1.Get_Input
+Imports System.Data.SqlClient
+Imports System.Math
+Imports System.IO
+Imports System.Security.Cryptography
+Imports System.Web
+Imports System.Xml.XPath
+Imports System.Drawing
+Imports Microsoft.Office.Interop
+
+Partial Public Class frmMenu
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Sub mnuClientUnverifyRetransmission_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuClientUnverifyRetransmit.ItemClick
+        lcCheckConnect = checkconnection()
+        ' Nothing opens unless checkconnection returns "Y". In every other case the click is
+        ' silently ignored.
+        If lcCheckConnect = "Y" Then
+            If Check_Checker("U", "N"c) = True Then
+                Call MainformDisplay()
+                frmClientUnverify.MdiParent = Me
+                ' Form_Purpose is set before Show so the shared instance opens in UpdateToUnverify
+                ' mode.
+                frmClientUnverify.Form_Purpose = frmClientUnverify.FormPurpose.UpdateToUnverify
+                frmClientUnverify.Show()
+                ' Both unverify entries share the single default instance of frmClientUnverify, so
+                ' both are disabled while it is open.
+                mnuClientUnverify.Enabled = False
+                mnuClientUnverifyRetransmit.Enabled = False
+            End If
+        End If
+    End Sub
+
+    Private Sub mnurptutifatca_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutifatca.ItemClick
+        Call MainformDisplay()
+        ' A new report form is created per click, and this menu item is never disabled, so each
+        ' click opens another window.
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 31
+        frm.Show()
+    End Sub
+
+    Private Sub mnuldDepositoryMast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldDepositoryMast.ItemClick
+        Call MainformDisplay()
+        ' This uses the default form instance, so repeated clicks reach the same window. Disabling
+        ' the menu item stops the click from being repeated while the window is open.
+        frmLDDepositoryMaster.MdiParent = Me
+        frmLDDepositoryMaster.Show()
+        mnuldDepositoryMast.Enabled = False
+    End Sub
+
+    Private Sub mnuldDebarredEntityMast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldDebarredEntityMast.ItemClick
+        Call MainformDisplay()
+        frmLDDebarredEntityMaster.MdiParent = Me
+        frmLDDebarredEntityMaster.Show()
+        mnuldDebarredEntityMast.Enabled = False
+    End Sub
+
+    Private Sub mnuldBenefiaryMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBenefiaryMaster.ItemClick
+        Call MainformDisplay()
+        FrmLdBeneficiaryMaster.MdiParent = Me
+        FrmLdBeneficiaryMaster.Show()
+        mnuldBenefiaryMaster.Enabled = False
+    End Sub
+
+    Private Sub ClientInfoforacchange_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ClientInfoforacchange.ItemClick
+        pCalledFromQuickSearch = False
+        ' These globals are set before FrmClientMaster_New is shown. The related menu entries are
+        ' disabled together with this one.
+        gcClmastOption = "changeactype"
+        Clientinfoforretransmit.Enabled = False
+        Call MainformDisplay()
+        MastInfo.Enabled = False
+        ClientInfoforacchange.Enabled = False
+        FrmClientMaster_New.MdiParent = Me
+        FrmClientMaster_New.Show()
+    End Sub
+
+    Private Sub mnuCDSLSubFamily_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLSubFamily.ItemClick
+        Call MainformDisplay()
+        FrmCDSLSubFamily.MdiParent = Me
+        FrmCDSLSubFamily.Show()
+        mnuCDSLSubFamily.Enabled = False
+    End Sub
+
+    Private Sub mnucdslzonal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucdslzonal.ItemClick
+        Call MainformDisplay()
+        FrmCDSLZonalmaster.MdiParent = Me
+        FrmCDSLZonalmaster.Show()
+        mnucdslzonal.Enabled = False
+    End Sub
+
+    Private Sub mnucdslregion_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucdslregion.ItemClick
+        Call MainformDisplay()
+        FrmCDSLRegionMaster.MdiParent = Me
+        FrmCDSLRegionMaster.Show()
+        mnucdslregion.Enabled = False
+    End Sub
+
+    Private Sub mnuCDSLRemissier_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLRemissier.ItemClick
+        Call MainformDisplay()
+        FrmCDSLRemissierMaster.MdiParent = Me
+        FrmCDSLRemissierMaster.Show()
+        mnuCDSLRemissier.Enabled = False
+    End Sub
+
+    Private Sub mnukraexportindotexformat_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnukraexportindotexformat.ItemClick
+        Try
+            Select Case gCompanyinfo(16)
+                ' The KRA DotEx export exists only for these values of gCompanyinfo(16). For any
+                ' other value the click does nothing and shows no message.
+                Case "0014", "0015", "0003", "0007", "0002", "0018", "0006", "0005", "0019", "0022", "0017", "0020", "0023", "0024", "0025", "0026", "0013", "0027", "0028", "0029", "0008", "0030", "0031", "0011", "0032", "0034", "0036", "0035", "0037", "0038", "0039", "0040", "0041", "0042"
+                    Dim Fname As String = "EXPORTKRAINDOTEXFORMAT"
+                    Dim Fcaption As String = "Export KRA Details in DotEx format"
+                    ' The role check runs before any window is shown, so a refused user leaves the
+                    ' menu state untouched.
+                    If Checkrole(Fname, Fcaption) = False Then
+                        Exit Sub
+                    End If
+
+                    Call MainformDisplay()
+                    frmexpdata.MdiParent = Me
+                    frmexpdata.pcImpExpOption = "KRA Details File Export in DotEx Format"
+                    frmexpdata.Show()
+                    mnukraexportindotexformat.Enabled = False
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    Private Sub mnubravaNixsMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubravaNixsMaster.ItemClick
+        Call MainformDisplay()
+        FrmBravaNixsMaster.MdiParent = Me
+        FrmBravaNixsMaster.Show()
+        mnubravaNixsMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuLdBackOfficeTerminal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdBackOfficeTerminal.ItemClick
+        Call MainformDisplay()
+        FrmLdBackOfficeTerminal.MdiParent = Me
+        FrmLdBackOfficeTerminal.Show()
+        mnuLdBackOfficeTerminal.Enabled = False
+
+    End Sub
+
+    Private Sub mnuLdCTCLTerminal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdCTCLTerminal.ItemClick
+        Call MainformDisplay()
+        FrmLDCTCLTerminal.MdiParent = Me
+        FrmLDCTCLTerminal.Show()
+        mnuLdCTCLTerminal.Enabled = False
+    End Sub
+
+    Private Sub mnudailyDataVerify_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudailyDataVerify.ItemClick
+        Dim Fname As String = "LdDailyDataVerify"
+        Dim Fcaption As String = ""
+        If Checkrole(Fname, Fcaption) = False Then Exit Sub
+
+        Call MainformDisplay()
+        FrmDailyDataVerify.MdiParent = Me
+        FrmDailyDataVerify.Show()
+        mnudailyDataVerify.Enabled = False
+    End Sub
+
+    Private Sub mnuCDSLCourierMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLCourierMaster.ItemClick
+        Call MainformDisplay()
+        ' Each click creates a new form, so disabling the item is what keeps it to one window. The
+        ' same form class serves CDSL and NSDL, and the depository comes from DpDetail.
+        Dim frm As New FrmCDSLCourierMaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.CDSL))
+        frm.MdiParent = Me
+        frm.Show()
+        mnuCDSLCourierMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuCDSLSMSMessageDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLSMSMessageDetails.ItemClick
+        Call MainformDisplay()
+        FrmCDSLSMSMessageDetails.MdiParent = Me
+        FrmCDSLSMSMessageDetails.Show()
+        mnuCDSLSMSMessageDetails.Enabled = False
+    End Sub
+
+    Private Sub mnuCDSLGeneralAccount_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLGeneralAccount.ItemClick
+        Call MainformDisplay()
+        Dim frm As New FrmCDSLGeneralAccount(New CCMDPBase.DpDetail(CCMDPBase.Depository.CDSL))
+        frm.MdiParent = Me
+        frm.Show()
+        mnuCDSLGeneralAccount.Enabled = False
+    End Sub
+
+    Private Sub mnuNSDLSMSMessageDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLSMSMessageDetails.ItemClick
+        Call MainformDisplay()
+        FrmNSDLSMSMessageDetails.MdiParent = Me
+        FrmNSDLSMSMessageDetails.Show()
+        mnuNSDLSMSMessageDetails.Enabled = False
+    End Sub
+
+    Private Sub mnuNSDLRemissier_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLRemissier.ItemClick
+        Call MainformDisplay()
+        Dim frm As New FrmNSDLRemissierMaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL))
+        frm.MdiParent = Me
+        frm.Show()
+        mnuCDSLGeneralAccount.Enabled = False
+        mnuNSDLRemissier.Enabled = False
+    End Sub
+
+    Private Sub mnuNSDLRegionMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLRegionMaster.ItemClick
+        Call MainformDisplay()
+        FrmNSDLRegionMaster.MdiParent = Me
+        FrmNSDLRegionMaster.Show()
+        mnuNSDLRegionMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuNSDLGeneralAccount_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLGeneralAccount.ItemClick
+        Call MainformDisplay()
+        ' This is the CDSL general account form, opened here for NSDL through its DpDetail.
+        Dim frm As New FrmCDSLGeneralAccount(New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL))
+        frm.MdiParent = Me
+        frm.Show()
+        mnuNSDLGeneralAccount.Enabled = False
+    End Sub
+
+    Private Sub mnuNSDLCourierMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLCourierMaster.ItemClick
+        Call MainformDisplay()
+        ' This is the CDSL courier form, opened here for NSDL through its DpDetail.
+        Dim frm As New FrmCDSLCourierMaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL))
+        frm.MdiParent = Me
+        frm.Show()
+        mnuNSDLCourierMaster.Enabled = False
+    End Sub
+
+End Class

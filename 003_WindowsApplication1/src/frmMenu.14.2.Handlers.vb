@@ -1,0 +1,207 @@
+Option Compare Text
+
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraTreeList
+Imports DevExpress.XtraTreeList.Nodes
+Imports Microsoft.VisualBasic
+Imports System.ComponentModel
+Imports DevExpress.XtraBars
+Imports DevExpress.XtraTab
+Imports DevExpress.XtraEditors.ViewInfo
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.XtraEditors.Drawing
+Imports DevExpress.XtraBars.Docking
+Imports DevExpress.Utils
+
+Partial Public Class frmMenu
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Sub mnuUtiuserlevel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiuserlevel.ItemClick
+        MainformDisplay()
+        ' The form's default instance is shown. The menu item is disabled so the same instance is
+        ' not opened again from here.
+        frmUtiUserMenuRole.MdiParent = Me
+        frmUtiUserMenuRole.Show()
+        mnuUtiuserlevel.Enabled = False
+    End Sub
+
+    Private Sub mnuUtiUserGroupMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiUserGroupMast.ItemClick
+        MainformDisplay()
+        frmutigroupmaster.MdiParent = Me
+        frmutigroupmaster.Show()
+        mnuUtiUserGroupMast.Enabled = False
+    End Sub
+
+    Private Sub mnuUserlistReport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserlistReport.ItemClick
+        ' A new report form is created on each click and the menu item stays enabled, so several
+        ' copies can be open. pnMenuIndex selects the report.
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 36
+        frm.Show()
+    End Sub
+
+    Private Sub mnurptutiuserlogon_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutiuserlogon.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 34
+        frm.Show()
+    End Sub
+
+    Private Sub mnuRptUserGroupProfile_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUserGroupProfile.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 35
+        frm.Show()
+    End Sub
+
+    Private Sub mnuAuditUserlistReport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAuditUserlistReport.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 37
+        frm.Show()
+    End Sub
+
+    Private Sub mnuRptAuditUserGroupProfileR_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptAuditUserGroupProfileR.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 38
+        frm.Show()
+    End Sub
+
+    Private Sub mnuutiGroupVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiGroupVerify.ItemClick
+        MainformDisplay()
+        ' One verification form class serves several modes. gcverifyoption must be set before Show
+        ' so the form opens in GROUP mode.
+        Dim frm As New frmutiusergroupverify
+        frm.MdiParent = Me
+        frm.gcverifyoption = "GROUP"
+        frm.Show()
+        mnuutiGroupVerify.Enabled = False
+    End Sub
+
+    Private Sub mnuutiUserlevelVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiUserlevelVerify.ItemClick
+        MainformDisplay()
+        Dim frm As New frmutiusergroupverify
+        frm.MdiParent = Me
+        frm.gcverifyoption = "USER"
+        frm.Show()
+        mnuutiUserlevelVerify.Enabled = False
+    End Sub
+
+    Private Sub mnuUserOracleAudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserOracleAudit.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 39
+        frm.Show()
+    End Sub
+
+    Private Sub mnuutiProfileVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiProfileVerify.ItemClick
+        MainformDisplay()
+        Dim frm As New frmutiusergroupverify
+        frm.MdiParent = Me
+        frm.gcverifyoption = "PROFILE"
+        frm.Show()
+        mnuutiUserlevelVerify.Enabled = False
+    End Sub
+
+    Private Sub mnuUserProfileAudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserProfileAudit.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 40
+        frm.Show()
+    End Sub
+
+    Private Sub mnuImpDalvezoXml_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoXml.ItemClick
+        Dim FChecker As Boolean
+        ' If Check_Checker returns False, the import form is not opened and the menu item stays
+        ' enabled.
+        FChecker = Check_Checker("M", "Y")
+        If FChecker = False Then
+            Exit Sub
+        End If
+        FrmDalvezoImporting.MdiParent = Me
+        FrmDalvezoImporting.Show()
+        mnuImpDalvezoXml.Enabled = False
+    End Sub
+
+    Private Sub mnuidbiexport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbiexport.ItemClick
+        MainformDisplay()
+        ' frmexpdata is a shared default instance, and pcImpExpOption must be set before Show.
+        ' Because the instance is shared, the last menu used decides the mode.
+        frmexpdata.MdiParent = Me
+        frmexpdata.pcImpExpOption = "NORBENO Export"
+        frmexpdata.Show()
+        mnuidbiexport.Enabled = False
+    End Sub
+
+    Private Sub mnuRgClResponse_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRgClResponse.ItemClick
+        MainformDisplay()
+        frmexpdata.MdiParent = Me
+        frmexpdata.pcImpExpOption = "Client Import Response"
+        frmexpdata.Show()
+        mnuRgClResponse.Enabled = False
+    End Sub
+
+    Private Sub mnuRgDPThirdPartyExp_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRgDPThirdPartyExp.ItemClick
+        MainformDisplay()
+        frmexpdata.MdiParent = Me
+        frmexpdata.pcImpExpOption = "DP Third Party Export"
+        frmexpdata.Show()
+        mnuRgClResponse.Enabled = False
+    End Sub
+
+    Private Sub mnurptactionaudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptactionaudit.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 41
+        frm.Show()
+    End Sub
+
+    Private Sub mnuImpDalvezoSign_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoSign.ItemClick
+        FrmDalvezoSignImport.MdiParent = Me
+        FrmDalvezoSignImport.Show()
+        mnuImpDalvezoSign.Enabled = False
+    End Sub
+
+    Private Sub mnuDalvezoPCR_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoPCR.ItemClick
+        FrmDalvezoPCR.MdiParent = Me
+        FrmDalvezoPCR.Show()
+        mnuDalvezoPCR.Enabled = False
+    End Sub
+
+    Private Sub mnuInOutAudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptInOutAudit.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 42
+        frm.Show()
+    End Sub
+
+    Private Sub mnurptPCRModifyLet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptPCRModifyLet.ItemClick
+
+        ' pnMenuIndex is set on the default instance before it is shown. The related menu items
+        ' are disabled first, so none of them can be used while the form opens.
+        frmComRptLet.MdiParent = Me
+        frmComRptLet.pnMenuIndex = 22
+        mnuEvlaliaWelcome.Enabled = False
+        mnuaddmodifylet.Enabled = False
+        mnumodificationLet.Enabled = False
+        mnurptPCRModifyLet.Enabled = False
+        frmComRptLet.Show()
+    End Sub
+
+    Private Sub mnuDalvezoSeriesBlock_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoSeriesBlock.ItemClick
+        MainformDisplay()
+        frmDalvezoBlockSeries.MdiParent = Me
+        frmDalvezoBlockSeries.Show()
+        mnuDalvezoSeriesBlock.Enabled = False
+    End Sub
+
+    Private Sub mnuUtiuserprofile_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiuserprofile.ItemClick
+        MainformDisplay()
+        FrmOracleProfile.MdiParent = Me
+        FrmOracleProfile.Show()
+        mnuUtiuserprofile.Enabled = False
+    End Sub
+
+End Class
