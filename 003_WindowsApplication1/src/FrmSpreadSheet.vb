@@ -21,6 +21,31 @@ Partial Friend Class FrmSpreadSheet
     Private currentWorkSheet As DevExpress.Spreadsheet.Worksheet = Nothing
     Private moSprdShtHelper As SpreadSheetAlphabets = Nothing
 
+    ''' <summary>Shows or hides the PDF export on the bar.</summary>
+    Friend WriteOnly Property ShowExportToPdf As Boolean
+        Set(value As Boolean)
+            btnExpPdf.Visibility = If(value, DevExpress.XtraBars.BarItemVisibility.Always, DevExpress.XtraBars.BarItemVisibility.Never)
+        End Set
+    End Property
+    ''' <summary>The number of the sheet's last used column (1 is A).</summary>
+    Private ReadOnly Property ActualLastColumn As Integer
+        Get
+            Return currentWorkSheet.GetUsedRange().RightColumnIndex + 1
+        End Get
+    End Property
+    ''' <summary>The number of the sheet's last used row (1 is the first).</summary>
+    Private ReadOnly Property ActualLastRow As Integer
+        Get
+            Return currentWorkSheet.GetUsedRange().BottomRowIndex + 1
+        End Get
+    End Property
+    ''' <summary>The letters of the last used column, where the table's header row ends.</summary>
+    Private ReadOnly Property LastTableHdrColumn As String
+        Get
+            Return moSprdShtHelper.Alphabets(ActualLastColumn - 1)
+        End Get
+    End Property
+
     Public Sub New()
         InitializeComponent()
         OnInitialise()

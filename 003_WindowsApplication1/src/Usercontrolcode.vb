@@ -106,6 +106,8 @@ Public Class XMLOperation
                 '--Serialize The Vales
                 writer.Serialize(file, ValToSerialize)
             End Using
+            ' FileHandle still holds the state read before the file was written (missing on a first save).
+            FileHandle.Refresh()
             '--Set File To Read Only
             FileHandle.IsReadOnly = True
             ' Assigning Attributes replaces every flag. A later CreateFile on the same path

@@ -1,4 +1,4 @@
-Option Compare Text
+﻿Option Compare Text
 
 Imports System.Data
 Imports System.Data.OleDb
@@ -367,8 +367,8 @@ Partial Public Class frmLogin
             ' checks for it with Tables.Contains.
             If gCompanyinfo(16) = "0002" Then
                 mcQuery = "Select cuserid from tblutiuser where trim(cuserid)='" + ctxtUser.Text.Trim.Replace("'", "''") + "' and cloginstatus='N'¥tblutiuser"
+                l_Al.Add(mcQuery)
             End If
-            l_Al.Add(mcQuery)
             If gCompanyinfo(16) = "0004" Then
                 ' The database date is returned as dd/mm/yyyy text for the trial check, for
                 ' company 0004 only.

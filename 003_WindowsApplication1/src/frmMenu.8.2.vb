@@ -12,9 +12,8 @@ Partial Public Class frmMenu
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub setCapsLockStatus()
         Dim capsLockStatus As Integer = 0
-        ' &H14 is the Caps Lock virtual key. GetKeyState is nonzero when the key is toggled on or
-        ' held down.
-        capsLockStatus = GetKeyState(&H14)
+        ' Nonzero while Caps Lock is toggled on (read through WinForms, which also works where user32 is missing).
+        capsLockStatus = If(Control.IsKeyLocked(Keys.CapsLock), 1, 0)
         If capsLockStatus <> 0 Then
             stBarCaps.Caption = "CAPS"
         Else
@@ -24,8 +23,8 @@ Partial Public Class frmMenu
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub setNumLockStatus()
         Dim NumLockStatus As Integer = 0
-        ' &H90 is the Num Lock virtual key, read the same way as Caps Lock.
-        NumLockStatus = GetKeyState(&H90)
+        ' Num Lock, read the same way as Caps Lock.
+        NumLockStatus = If(Control.IsKeyLocked(Keys.NumLock), 1, 0)
         If NumLockStatus <> 0 Then
             stBarNum.Caption = "NUM"
         Else

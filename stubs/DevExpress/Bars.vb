@@ -103,6 +103,9 @@ Namespace DevExpress.XtraBars
         Public Property LargeImage As Image
         Public Property ImageIndex As Integer = -1
         Public Property LargeImageIndex As Integer = -1
+        Public Property DisabledImageIndex As Integer = -1
+        Public Property DisabledLargeImageIndex As Integer = -1
+        Public Property AllowGlyphSkinning As DevExpress.Utils.DefaultBoolean
         Public Property Image As Image
             Get
                 Return _image
@@ -339,6 +342,15 @@ Namespace DevExpress.XtraBars
         Public Property ActAsDropDown As Boolean
         Public Property GroupIndex As Integer
         Public Property Down As Boolean
+        Public Property CausesValidation As Boolean
+        Public Property ImageIndexDisabled As Integer
+            Get
+                Return ImageOptions.DisabledImageIndex
+            End Get
+            Set(value As Integer)
+                ImageOptions.DisabledImageIndex = value
+            End Set
+        End Property
     End Class
 
     Public Class BarLargeButtonItem

@@ -358,6 +358,15 @@ Namespace DevExpress.XtraEditors
         End Sub
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
+        ''' <summary>Collapses the first panel, as the control's collapse button does.</summary>
+        Public Property Collapsed As Boolean
+            Get
+                Return Panel1Collapsed
+            End Get
+            Set(value As Boolean)
+                Panel1Collapsed = value
+            End Set
+        End Property
         Public Property Horizontal As Boolean
             Get
                 Return Orientation = Orientation.Vertical
@@ -537,6 +546,16 @@ Namespace DevExpress.XtraEditors.DXErrorProvider
         End Function
     End Class
 
+    ''' <summary>Compares a value by an operator, as ConditionValidationRule does.</summary>
+    Public NotInheritable Class ValidationHelper
+        Private Sub New()
+        End Sub
+        Public Shared Function Validate(value As Object, op As ConditionOperator, value1 As Object, value2 As Object, values As ICollection, caseSensitive As Boolean) As Boolean
+            Dim rule As New ConditionValidationRule With {.ConditionOperator = op, .Value1 = value1, .Value2 = value2, .CaseSensitive = caseSensitive}
+            Return rule.Validate(Nothing, value)
+        End Function
+    End Class
+
     ''' <summary>Checks the rules set on controls and marks the controls that break them.</summary>
     Public Class DXValidationProvider
         Inherits Component
@@ -557,7 +576,13 @@ Namespace DevExpress.XtraEditors.DXErrorProvider
             container?.Add(Me)
         End Sub
         Public Sub SetValidationRule(c As Control, rule As ValidationRule)
+            If rule IsNot Nothing AndAlso Not _rules.ContainsKey(c) Then AddHandler c.Validating, AddressOf Validating
             If rule Is Nothing Then _rules.Remove(c) Else _rules(c) = rule
+        End Sub
+        ''' <summary>In Auto mode a control's rule is checked when the control loses focus.</summary>
+        Protected Overridable Sub Validating(sender As Object, e As CancelEventArgs)
+            Dim c = TryCast(sender, Control)
+            If ValidationMode = ValidationMode.Auto AndAlso c IsNot Nothing AndAlso _rules.ContainsKey(c) Then Validate(c)
         End Sub
         Public Function GetValidationRule(c As Control) As ValidationRule
             Dim r As ValidationRule = Nothing

@@ -16,6 +16,7 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Enum ButtonPredefines
         Glyph
+        [Default]
         Close
         Right
         Left
@@ -321,8 +322,14 @@ Namespace DevExpress.XtraEditors.Controls
         End Function
     End Class
 
+    ''' <summary>One item of a list box: its value.</summary>
+    Public Class ListBoxItem
+        Public Property Value As Object
+    End Class
+
     ''' <summary>One item of a checked list.</summary>
     Public Class CheckedListBoxItem
+        Inherits ListBoxItem
         Public Sub New()
         End Sub
         Public Sub New(value As Object)
@@ -337,7 +344,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public Sub New(value As Object, description As String, state As CheckState)
             Me.Value = value : Me.Description = description : CheckState = state
         End Sub
-        Public Property Value As Object
         Public Property Description As String
         Public Property CheckState As CheckState
         Public Property Enabled As Boolean = True
@@ -373,6 +379,11 @@ Namespace DevExpress.XtraEditors.Controls
             MyBase.Add(New CheckedListBoxItem(value, description, state) With {.Enabled = enabled})
             Return Count - 1
         End Function
+        Public Sub AddRange(values As Object())
+            For Each v In values
+                Add(v)
+            Next
+        End Sub
         Public Sub AddRange(values As CheckedListBoxItem())
             For Each v In values
                 MyBase.Add(v)

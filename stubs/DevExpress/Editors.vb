@@ -1036,6 +1036,8 @@ Namespace DevExpress.XtraEditors
         Private ReadOnly _pic As New PictureBox
 
         Public Sub New()
+            ' a picture may lie on its parent's background (BackColor Transparent)
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             Host(_pic)
             OnPropertiesChanged()
         End Sub

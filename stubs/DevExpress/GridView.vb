@@ -65,6 +65,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
+        ''' <summary>The rows of the view in the order it shows them.</summary>
+        Public Function CreateDataController() As DevExpress.Data.BaseGridController
+            Return New DevExpress.Data.BaseGridController(Rows())
+        End Function
+
         Protected Function Rows() As IList
             If GridControl Is Nothing Then Return Nothing
             Return ListSource.GetList(GridControl.DataSource, GridControl.DataMember)
@@ -662,6 +667,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         Public Property ActiveFilterEnabled As Boolean = True
+        Public ReadOnly Property ActiveFilterCriteria As DevExpress.Data.Filtering.CriteriaOperator
+            Get
+                Return DevExpress.Data.Filtering.CriteriaOperator.Parse(ActiveFilterString)
+            End Get
+        End Property
 
         Private Sub ApplyFilter()
             Dim view = TryCast(Rows(), DataView)
@@ -1147,6 +1157,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub Clear()
             _view.ActiveFilterString = ""
         End Sub
+        Public ReadOnly Property Expression As String
+            Get
+                Return _view.ActiveFilterString
+            End Get
+        End Property
         Public ReadOnly Property IsEmpty As Boolean
             Get
                 Return _view.ActiveFilterString = ""
@@ -1218,6 +1233,16 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
                 Return _view
             End Get
         End Property
+        ''' <summary>The cell's place in the grid control (empty when the row or column is not shown).</summary>
+        Public Function GetGridCellInfo(rowHandle As Integer, column As GridColumn) As GridCellInfo
+            Dim dgv = _view.Dgv
+            Dim r As Rectangle = Rectangle.Empty
+            If dgv IsNot Nothing AndAlso column IsNot Nothing AndAlso rowHandle >= 0 AndAlso rowHandle < dgv.RowCount AndAlso dgv.Columns.Contains(column.FieldName) Then
+                r = dgv.GetCellDisplayRectangle(dgv.Columns(column.FieldName).Index, rowHandle, False)
+                r.Offset(dgv.Location)
+            End If
+            Return New GridCellInfo With {.Bounds = r, .RowHandle = rowHandle, .Column = column}
+        End Function
         Public ReadOnly Property VScrollBarPresence As ScrollBarPresence
             Get
                 Dim dgv = _view.Dgv
@@ -1225,6 +1250,12 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
                 Return If(dgv.DisplayedRowCount(False) < dgv.RowCount, ScrollBarPresence.Visible, ScrollBarPresence.Hidden)
             End Get
         End Property
+    End Class
+
+    Public Class GridCellInfo
+        Public Property Bounds As Rectangle
+        Public Property RowHandle As Integer
+        Public Property Column As GridColumn
     End Class
 
     Public Class GridViewRects

@@ -238,6 +238,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property EnableFooterMenu As Boolean = True
         Public Property EnableGroupPanelMenu As Boolean = True
         Public Property ShowGroupSortSummaryItems As Boolean = True
+        Public Property ShowDateTimeGroupIntervalItems As Boolean = True
         Public Property ShowAddNewSummaryItem As DefaultBoolean
         Public Property ShowConditionalFormattingItem As Boolean
     End Class

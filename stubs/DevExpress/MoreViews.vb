@@ -260,6 +260,12 @@ Namespace DevExpress.XtraNavBar
         End Function
     End Class
 
+    Public Class NavBarHitInfo
+        Public Property Group As NavBarGroup
+        Public Property InGroupCaption As Boolean
+        Public Property InGroupButton As Boolean
+    End Class
+
     Public Class NavPaneOptions
         Public Property ExpandedWidth As Integer
         Public Property ShowGroupImageInHeader As Boolean
@@ -282,6 +288,12 @@ Namespace DevExpress.XtraNavBar
         Public Property LargeImages As Object
         Public ReadOnly Property OptionsNavPane As New NavPaneOptions
         Public Event LinkClicked As NavBarLinkEventHandler
+        Public Property StoreDefaultPaintStyleName As Boolean
+        ''' <summary>What lies at a point of the bar: a group's caption, or nothing.</summary>
+        Public Function CalcHitInfo(pt As Point) As NavBarHitInfo
+            Dim g = TryCast(GetChildAtPoint(pt)?.Tag, NavBarGroup)
+            Return New NavBarHitInfo With {.Group = g, .InGroupCaption = g IsNot Nothing}
+        End Function
 
         Public Sub New()
             FlowDirection = FlowDirection.TopDown
@@ -292,7 +304,7 @@ Namespace DevExpress.XtraNavBar
         Friend Sub ShowGroups()
             Controls.Clear()
             For Each g In Groups.Where(Function(x) x.Visible)
-                Controls.Add(New Label With {.Text = g.Caption, .Font = New Font(Font, FontStyle.Bold), .AutoSize = True})
+                Controls.Add(New Label With {.Text = g.Caption, .Font = New Font(Font, FontStyle.Bold), .AutoSize = True, .Tag = g})
                 If g.ControlContainer IsNot Nothing Then Controls.Add(g.ControlContainer)
                 For Each l In g.ItemLinks.Where(Function(x) x.Item.Visible)
                     Dim link = l

@@ -87,6 +87,13 @@ Namespace DevExpress.XtraBars.Ribbon
     Public Class GalleryDropDown
         Inherits Component
         Implements ISupportInitialize
+        Public Sub New()
+        End Sub
+        Public Sub New(container As IContainer)
+            container?.Add(Me)
+        End Sub
+        Public Property Manager As Object
+        Public Property Name As String
         Private Sub InitBegin() Implements ISupportInitialize.BeginInit
         End Sub
         Private Sub InitEnd() Implements ISupportInitialize.EndInit
@@ -183,14 +190,28 @@ Namespace DevExpress.XtraBars.Alerter
             Show(owner, info.Caption, info.Text)
         End Sub
 
+        Public Property ShowPinButton As Boolean = True
+        Public Event BeforeFormShow As AlertFormEventHandler
+        Public Event FormClosing As AlertFormClosingEventHandler
+
+        Public Sub Show(owner As Form)
+            Show(owner, "", "")
+        End Sub
+
+        ''' <summary>Shows the alert window at the lower right; BeforeFormShow may fill it and move it.</summary>
         Public Sub Show(owner As Form, caption As String, text As String)
-            Dim f As New Form With {.FormBorderStyle = FormBorderStyle.FixedToolWindow, .ShowInTaskbar = False, .TopMost = True,
+            Dim f As New AlertFormCore With {.FormBorderStyle = FormBorderStyle.FixedToolWindow, .ShowInTaskbar = False, .TopMost = True,
                 .StartPosition = FormStartPosition.Manual, .Size = New Size(300, 110), .Text = caption}
-            Dim l As New Label With {.Dock = DockStyle.Fill, .Text = text, .Padding = New Padding(6)}
-            If AppearanceText.Options.UseFont Then l.Font = AppearanceText.Font
-            f.Controls.Add(l)
+            If text <> "" Then
+                Dim l As New Label With {.Dock = DockStyle.Fill, .Text = text, .Padding = New Padding(6)}
+                If AppearanceText.Options.UseFont Then l.Font = AppearanceText.Font
+                f.Controls.Add(l)
+            End If
             Dim area = Screen.PrimaryScreen.WorkingArea
-            f.Location = New Point(area.Right - f.Width - 8, area.Bottom - f.Height - 8)
+            Dim e As New AlertFormEventArgs(f) With {.Location = New Point(area.Right - f.Width - 8, area.Bottom - f.Height - 8)}
+            RaiseEvent BeforeFormShow(Me, e)
+            f.Location = e.Location
+            AddHandler f.FormClosing, Sub() RaiseEvent FormClosing(Me, New AlertFormClosingEventArgs(f))
             Dim t As New Timer With {.Interval = AutoFormDelay}
             AddHandler t.Tick, Sub()
                                    t.Stop()
@@ -199,6 +220,39 @@ Namespace DevExpress.XtraBars.Alerter
             f.Show(owner)
             t.Start()
         End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraBars.Alerter
+    ''' <summary>The window an AlertControl shows.</summary>
+    Public Class AlertFormCore
+        Inherits Form
+    End Class
+
+    Public Class AlertFormEventArgs
+        Inherits EventArgs
+        Public Sub New(form As AlertFormCore)
+            AlertForm = form
+        End Sub
+        Public ReadOnly Property AlertForm As AlertFormCore
+        Public Property Location As Point
+    End Class
+
+    Public Class AlertFormClosingEventArgs
+        Inherits AlertFormEventArgs
+        Public Sub New(form As AlertFormCore)
+            MyBase.New(form)
+        End Sub
+    End Class
+
+    Public Delegate Sub AlertFormEventHandler(sender As Object, e As AlertFormEventArgs)
+    Public Delegate Sub AlertFormClosingEventHandler(sender As Object, e As AlertFormClosingEventArgs)
+End Namespace
+
+Namespace DevExpress.XtraBars.Docking2010
+    ''' <summary>A panel of buttons.</summary>
+    Public Class WindowsUIButtonPanel
+        Inherits FlowLayoutPanel
     End Class
 End Namespace
 
@@ -757,6 +811,36 @@ Namespace DevExpress.XtraEditors
 
     Public Delegate Sub TileItemClickEventHandler(sender As Object, e As TileItemEventArgs)
 
+    Public Enum TileItemContentAlignment
+        [Default]
+        TopLeft
+        TopCenter
+        TopRight
+        MiddleLeft
+        MiddleCenter
+        MiddleRight
+        BottomLeft
+        BottomCenter
+        BottomRight
+        Manual
+    End Enum
+
+    Public Enum TileItemSize
+        [Default]
+        Small
+        Medium
+        Wide
+        Large
+    End Enum
+
+    ''' <summary>The button that shows a tile: it also reports double clicks.</summary>
+    Friend Class TileButton
+        Inherits Button
+        Public Sub New()
+            SetStyle(ControlStyles.StandardClick Or ControlStyles.StandardDoubleClick, True)
+        End Sub
+    End Class
+
     ''' <summary>A tile: a button showing its elements' text.</summary>
     Public Class TileItem
         Inherits Component
@@ -769,9 +853,20 @@ Namespace DevExpress.XtraEditors
         Public Property ItemSize As Integer
         Public Property Visible As Boolean = True
         Public Property Checked As Boolean
+        Public Property Image As Image
+        Public Property ImageAlignment As TileItemContentAlignment
+        Public Property TextAlignment As TileItemContentAlignment
         Public Event ItemClick As TileItemClickEventHandler
+        Public Event ItemDoubleClick As TileItemClickEventHandler
+        Public Event RightItemClick As TileItemClickEventHandler
         Friend Sub PerformClick()
             RaiseEvent ItemClick(Me, New TileItemEventArgs(Me))
+        End Sub
+        Friend Sub PerformDoubleClick()
+            RaiseEvent ItemDoubleClick(Me, New TileItemEventArgs(Me))
+        End Sub
+        Friend Sub PerformRightClick()
+            RaiseEvent RightItemClick(Me, New TileItemEventArgs(Me))
         End Sub
         Friend Function Caption() As String
             Dim t = String.Join(" ", Elements.Select(Function(e) e.Text).Where(Function(s) Not String.IsNullOrEmpty(s)))
@@ -807,7 +902,9 @@ Namespace DevExpress.XtraEditors
             For Each g In Groups.Where(Function(x) x.Visible)
                 For Each t In g.Items.Where(Function(x) x.Visible)
                     Dim tile = t
-                    Dim b As New Button With {.Text = t.Caption(), .Size = New Size(ItemSize, 60), .Tag = t}
+                    Dim b As New TileButton With {.Text = t.Caption(), .Size = New Size(ItemSize, 60), .Tag = t, .Image = t.Image, .TextImageRelation = TextImageRelation.ImageAboveText}
+                    AddHandler b.DoubleClick, Sub() tile.PerformDoubleClick()
+                    AddHandler b.MouseUp, Sub(s, m) If m.Button = MouseButtons.Right Then tile.PerformRightClick()
                     AddHandler b.Click, Sub()
                                             tile.PerformClick()
                                             RaiseEvent ItemClick(Me, New TileItemEventArgs(tile))

@@ -463,8 +463,26 @@ Namespace DevExpress.Utils
         Inherits ToolTipItem
     End Class
 
+    Public Class ToolTipItemCollection
+        Inherits List(Of ToolTipItem)
+        Public Sub AddSeparator()
+            Add(New ToolTipSeparatorItem)
+        End Sub
+    End Class
+
+    Public Class ToolTipControllerShowEventArgs
+        Inherits EventArgs
+        Public Property ToolTip As String
+        Public Property SuperTip As SuperToolTip
+        Public Property ToolTipType As ToolTipType
+        Public Property SelectedControl As Control
+        Public ReadOnly Property Appearance As New AppearanceObject
+    End Class
+
+    Public Delegate Sub ToolTipControllerBeforeShowEventHandler(sender As Object, e As ToolTipControllerShowEventArgs)
+
     Public Class SuperToolTip
-        Public ReadOnly Property Items As New List(Of ToolTipItem)
+        Public ReadOnly Property Items As New ToolTipItemCollection
         Public Property AllowHtmlText As DefaultBoolean
         Public Overrides Function ToString() As String
             Return String.Join(Environment.NewLine, Items.Select(Function(i) i.Text).Where(Function(t) Not String.IsNullOrEmpty(t)))
@@ -486,6 +504,27 @@ Namespace DevExpress.Utils
         Public Property ToolTipType As ToolTipType
         Public Property RoundRadius As Integer
         Public Property ImageList As Object
+        Public Property ImageIndex As Integer = -1
+        Public Property CloseOnClick As DefaultBoolean
+        Public Event BeforeShow As ToolTipControllerBeforeShowEventHandler
+        Private Function BeforeShowArgs(text As String, c As Control) As ToolTipControllerShowEventArgs
+            Dim e As New ToolTipControllerShowEventArgs With {.ToolTip = text, .SelectedControl = c, .ToolTipType = ToolTipType}
+            RaiseEvent BeforeShow(Me, e)
+            Return e
+        End Function
+        ''' <summary>Shows the hint the arguments carry (their super tip's text when they have one) beside the control.</summary>
+        Public Sub ShowHint(args As ToolTipControllerShowEventArgs, control As Object)
+            ShowHint(If(args.SuperTip?.ToString(), args.ToolTip), control, ToolTipLocation)
+        End Sub
+        ''' <summary>Shows the hint beside the control.</summary>
+        Public Sub ShowHint(text As String, control As Object, location As ToolTipLocation)
+            Dim c = TryCast(control, Control)
+            If c Is Nothing Then
+                ShowHint(text, location)
+            Else
+                _tip.Show(BeforeShowArgs(text, c).ToolTip, c, 0, c.Height, _tip.AutoPopDelay)
+            End If
+        End Sub
         Public Property AllowHtmlText As Boolean
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property AppearanceTitle As New AppearanceObject
@@ -513,7 +552,7 @@ Namespace DevExpress.Utils
         End Sub
         Public Sub ShowHint(text As String, location As ToolTipLocation)
             Dim f = Form.ActiveForm
-            If f IsNot Nothing Then _tip.Show(text, f, f.PointToClient(Cursor.Position), _tip.AutoPopDelay)
+            If f IsNot Nothing Then _tip.Show(BeforeShowArgs(text, f).ToolTip, f, f.PointToClient(Cursor.Position), _tip.AutoPopDelay)
         End Sub
         ''' <summary>Shows a tip beside the control the handler was raised for.</summary>
         Public Sub ShowToolTip(sender As Object, text As String, title As String, location As ToolTipLocation, showBeak As Boolean)
@@ -528,7 +567,7 @@ Namespace DevExpress.Utils
 
         Public Sub ShowHint(text As String, screenPoint As Point)
             Dim f = Form.ActiveForm
-            If f IsNot Nothing Then _tip.Show(text, f, f.PointToClient(screenPoint), _tip.AutoPopDelay)
+            If f IsNot Nothing Then _tip.Show(BeforeShowArgs(text, f).ToolTip, f, f.PointToClient(screenPoint), _tip.AutoPopDelay)
         End Sub
 
         Public Sub ShowHint(text As String)
@@ -679,6 +718,7 @@ Namespace DevExpress.Skins
         End Sub
         Public Const SkinForm As String = "Form"
         Public Const SkinLabel As String = "Label"
+        Public Const SkinGroupPanel As String = "GroupPanel"
         Public Shared Function GetSkin(provider As Object) As Skin
             Return New Skin
         End Function

@@ -1,22 +1,75 @@
 Imports System.IO
+Imports System.Windows.Forms
 Imports Xunit
 
-' Drives the client's login through frmLogin's own code, as frmMenu's relogin does (OnLoginLoad, OnConnect,
+' The tests open the program's windows; they run one at a time (Mono's WinForms is not made for windows on two threads).
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Drives the client's HO login through frmLogin's own code, as frmMenu's relogin does (OnLoginLoad, OnConnect,
 ' AfterConnectValidate), against the local database (db/start.sh) with the seeded user. Needs an X display.
 Public Class LoginTests
+    Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
+
+    ' The login reads LdMaster.ini and the version of ZENSATRO.EXE beside the running program and under
+    ' CMHOME\ZENSATRO; the test runner is the running program here.
+    Shared Sub New()
+        ' The login reads today's date written as dd/MM/yyyy back as a date: the users' short date format.
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-GB")
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
+        Dim built = AppDomain.CurrentDomain.BaseDirectory
+        For Each f In {"ZENSATRO.EXE", "LdMaster.ini"}
+            File.Copy(Path.Combine(built, f), Path.Combine(Application.StartupPath, f), True)
+        Next
+        Dim home = Path.Combine(Path.GetTempPath(), "cmhome-tests")
+        Directory.CreateDirectory(Path.Combine(home, "ZENSATRO"))
+        File.Copy(Path.Combine(built, "ZENSATRO.EXE"), Path.Combine(home, "ZENSATRO", "ZENSATRO.EXE"), True)
+        Environment.SetEnvironmentVariable("CMHOME", home)
+        ' The login makes c:\Temp when Dir does not find it; under Mono Dir looks for it as Temp in a folder "c:".
+        Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "c:", "Temp"))
+    End Sub
+
+    ''' <summary>Closes the message boxes the program shows while the action runs and gives their captions.</summary>
+    Private Shared Function Answering(action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal Then shown.Add(f.Text) : f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    Private Shared Function Global_(name As String) As Object
+        Return Program.GetType("WindowsApplication1.generalmodule").GetField(name).GetValue(Nothing)
+    End Function
+
     <Fact>
     Public Sub SeededUserLogsInThroughFrmLogin()
-        ' The login's Load wants CMHOME\ZENSATRO\ZENSATRO.EXE to be the same build as the program itself.
-        Dim home = Path.Combine(Path.GetTempPath(), "cmhome-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Path.Combine(home, "ZENSATRO"))
-        Dim built = AppDomain.CurrentDomain.BaseDirectory
-        File.Copy(Path.Combine(built, "ZENSATRO.exe"), Path.Combine(home, "ZENSATRO", "ZENSATRO.EXE"))
-        Environment.SetEnvironmentVariable("CMHOME", home)
-
         Using login As New WindowsApplication1.frmLogin()
-            Assert.True(login.OnLoginLoad())
-            Assert.True(login.OnConnect(False, "CCMADMIN", "Ccm12345"))
-            Assert.True(login.AfterConnectValidate())
+            Dim ok As Boolean
+            Dim shown = Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.Empty(shown)
+            Assert.True(ok)
+            Assert.Equal("0010", Global_("gCompanyinfo")(16))
+            Assert.Equal("CCMADMIN", Global_("gcUserId"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WrongPasswordGivesTheProgramsMessage()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean = True
+            Dim shown = Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "wrong-password"))
+            Assert.False(ok)
+            Assert.Equal({"ZENSATRO - Centralised Client Management"}, shown)
+            Assert.Contains("Invalid", CStr(Global_("gcErrorMessage")), StringComparison.OrdinalIgnoreCase)
         End Using
     End Sub
 End Class
