@@ -301,3 +301,18 @@ Namespace DevExpress.XtraPrinting
         End Sub
     End Class
 End Namespace
+
+Namespace DevExpress.XtraPrinting.Drawing
+
+    ' A report's watermark: its text, which RestoreFromXml reads back from a file of <Watermark><Text>…</Text></Watermark>.
+    Public Class Watermark
+        Public Property Text As String
+
+        Public Sub RestoreFromXml(path As String)
+            Dim doc As New System.Xml.XmlDocument
+            doc.Load(path)
+            Text = doc.DocumentElement.SelectSingleNode("Text")?.InnerText
+        End Sub
+    End Class
+
+End Namespace

@@ -105,8 +105,8 @@ Namespace DevExpress.XtraReports.UI
     End Class
 
     Public Class XRWatermark
+        Inherits Global.DevExpress.XtraPrinting.Drawing.Watermark
         Public Property Id As Object
-        Public Property Text As String
         Public Property ImageSource As Object
     End Class
 
