@@ -32,7 +32,7 @@ Partial Public Class DataService
             Dim dec As String = Decrypt(lcenc)
             Dim dec2 As String = Decrypt(lcenc2)
             Dim CRMpath As String = lcCRM_Svr
-            logger(LogCategory.Exception, "SET CONNECTION")
+            Logger.WriteLog(LogCategory.Exception, "SET CONNECTION")
             lcorerrCDO = gcconnection.LD_Connect(dec, dec2, CRMpath)
             Dim sql As String = "  SELECT distinct TO_DESTINATION, CC_DESTINATION  " &
                   "  FROM CCM_EMAIL_DEST_CONFIG_T  " &
@@ -74,7 +74,7 @@ Partial Public Class DataService
             Dim lcfilename1 As String = "ACK_" & lcfilename
             Dim lcfullpath As String = lcpath & "\" & lcfilename1
             If Not IsPathInsideFolder(lcpath, lcfullpath) Then
-                logger(LogCategory.Exception, "Invalid file name: " & lcfilename)
+                Logger.WriteLog(LogCategory.Exception, "Invalid file name: " & lcfilename)
                 Exit Function
             End If
 
@@ -146,28 +146,18 @@ Partial Public Class DataService
                 smtp.[Send](mailMsg)
                 strError = "Message sent"
             Catch ex As Exception
-                logger(LogCategory.Exception, "Error sending message for file " & lcfilename & " :" & ex.Message)
+                Logger.WriteLog(LogCategory.Exception, "Error sending message for file " & lcfilename & " :" & ex.Message)
                 strError = ex.Message
                 intError = 1
             End Try
 
         Catch ex As Exception
             ServiceError.CatchOperations(ex, objAuthenticateClient.RequestDetails)
-            logger(LogCategory.Exception, If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message))
+            Logger.WriteLog(LogCategory.Exception, If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message))
             Return False
         Finally
         End Try
 
     End Function
 
-    Private Shared Function IsPathInsideFolder(ByVal folder As String, ByVal filePath As String) As Boolean
-        ' The trailing separator is trimmed and re-added so the folder always ends in exactly one
-        ' backslash. Without it, "C:\out" would also match "C:\outbox\x.xml". GetFullPath resolves
-        ' "..", so a name like "..\x" ends up outside the folder and is rejected.
-        Dim baseDir As String = Path.GetFullPath(folder & "\").TrimEnd("\"c) & "\"
-        Dim target As String = Path.GetFullPath(filePath)
-        ' The length check rejects a path that resolves to the folder itself, for example an empty
-        ' file name.
-        Return target.StartsWith(baseDir, StringComparison.OrdinalIgnoreCase) AndAlso target.Length > baseDir.Length
-    End Function
 End Class

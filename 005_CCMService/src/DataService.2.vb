@@ -541,7 +541,7 @@ Partial Public Class DataService
         Catch ex As Exception
             ' When an inner exception exists, only its message is written to this log, and the
             ' outer message is not.
-            ServiceError.CatchOperations(ex, ServiceRequest.RequestDetails)
+            ServiceError.CatchOperations(ex, authClient.RequestDetails)
             If ex.InnerException IsNot Nothing Then
                 WriteLog(LogCategory.BLL, ex.InnerException.Message)
             Else

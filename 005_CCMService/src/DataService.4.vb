@@ -200,10 +200,10 @@ Partial Public Class DataService
             Dim datatablelc As DataTable = JsonStringToDataTable(lccontent)
             Logger.WriteLog(LogCategory.Debug, "Ksla token content table=" & datatablelc.Rows(0).Item(1))
             If (Not lccontent.result.Contains("success")) AndAlso (datatablelc IsNot Nothing AndAlso datatablelc.Rows.Count > 0) Then
-                Throw New Exception(Convert.ToString(datatablelc.Rows(0).Item(1)))
+                Throw New Exception(System.Convert.ToString(datatablelc.Rows(0).Item(1)))
             End If
             If Not String.IsNullOrWhiteSpace(lccontent) AndAlso datatablelc IsNot Nothing AndAlso datatablelc.Rows.Count > 0 Then
-                lics = Convert.ToString(datatablelc.Rows(0).Item(1))
+                lics = System.Convert.ToString(datatablelc.Rows(0).Item(1))
             Else
                 Throw New Exception("getToken issue or user has no permission for the application")
             End If
@@ -215,7 +215,7 @@ Partial Public Class DataService
             lcipaddress_log = lcipaddress_log.Replace(vbTab, "").Trim()
             If (lcverifyresult.ToLower().Contains("user not authorized")) Then
                 datatablelc = JsonStringToDataTable(lccontent)
-                Throw New Exception(Convert.ToString(datatablelc.Rows(0).Item(1)))
+                Throw New Exception(System.Convert.ToString(datatablelc.Rows(0).Item(1)))
             End If
 
             Return lcipaddress_log

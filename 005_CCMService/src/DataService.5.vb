@@ -31,12 +31,6 @@ Partial Public Class DataService
     Dim gcTaxonomy_NPO As String
     Dim gcTaxonomy_LOOK_THROUGH As String
     Dim gcTaxonomy_LLP As String
-    Public RandomNum As String
-    Public gcSFTPPortCVLKRA As String
-    Public gcSFTPHOSTCVLKRA As String
-    Public gcSFTPUserIdUploadCVLKRA As String
-    Public gcSFTPUserIdDwnCVLKRA As String
-    Public gcSFTPPswCVLKRA As String
     Private cls As Authentication.AuthenticateClient
 
 #End Region
@@ -294,7 +288,7 @@ lekraupdateFlag As String, CallFromEXE As Boolean, ckycoption As String) As Stri
                 gcfullname = dt.Rows(0)("FULL_NAME").ToString().Trim()
             End If
             Dim i As Object
-            i = Upload_Download_Files_KRA_AOBO(lckraoption, gcOraconn_lsfcrm_live, p_clientcode, p_comclno,
+            i = UploadtoCVLKRAAPI(lckraoption, gcOraconn_lsfcrm_live, p_clientcode, p_comclno,
                                                  p_DateFrom, p_DateTo, p_ucccategory,
                                                  lcpanCVL, dtKRAappdt, chkSelectAll,
                                                  cmbckycoption, cboclientstatus,

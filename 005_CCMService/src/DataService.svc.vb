@@ -140,6 +140,8 @@ Partial Public Class DataService
 
     Private Sub InitializeClient()
         authClient = New AuthenticateClient(OperationContext.Current)
+        AuthenticateClient = authClient : objAuthClient = authClient : objAuthenticateClient = authClient : gcauthclient = authClient : cls = authClient
+        locclsreports = clsClientreportscls
     End Sub
 
 #Region "Interface Methods"

@@ -9,9 +9,9 @@ Public Class EmailUpdate
         Dim configID = System.Configuration.ConfigurationManager.AppSettings(Key_ID)
         Dim configName = System.Configuration.ConfigurationManager.AppSettings(Key_DAO)
         Dim configPass = System.Configuration.ConfigurationManager.AppSettings(Key_Pass)
-        Dim DbID As String = CCMServiceCryptoEngine.Decrypt(configID, "<DB_ID_DECRYPTION_KEY>")
-        Dim DbName As String = CCMServiceCryptoEngine.Decrypt(configName, Key_DAO)
-        Dim DbPass As String = CCMServiceCryptoEngine.Decrypt(configPass, "<DB_PASSWORD_DECRYPTION_KEY>")
+        Dim DbID As String = Common.CommonCryptoEngine.Decrypt(configID, "<DB_ID_DECRYPTION_KEY>")
+        Dim DbName As String = Common.CommonCryptoEngine.Decrypt(configName, Key_DAO)
+        Dim DbPass As String = Common.CommonCryptoEngine.Decrypt(configPass, "<DB_PASSWORD_DECRYPTION_KEY>")
 
         Dim dbConn As CCMConnection = New CCMConnection()
 
