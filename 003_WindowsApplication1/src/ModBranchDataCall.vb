@@ -34,12 +34,15 @@ Module ModBranchDataCall
     Friend Function Branch_LD_Connect(pcUserID As String, pcUserPwd As String, pcServiceUri As String, ByRef pcErrorMessage As String) As Boolean
         Try
             loLogindet = New LoginDetails()
-            loLogindet.UserId = pcUserID
-            loLogindet.Password = pcUserPwd
+            ' The service's connection decrypts the user and password it receives.
+            loLogindet.UserId = CommonCryptoEngine.Encrypt(pcUserID, "<ENCRYPTION_KEY>")
+            loLogindet.Password = CommonCryptoEngine.Encrypt(pcUserPwd, "<ENCRYPTION_KEY>")
             ' The new client is stored shared, so a second connect replaces the client every later
             ' branch call uses.
             ServiceEndpoint.CCMServiceClient = (New ServiceEndpoint).CreateServiceClient(loLogindet, pcServiceUri)
-            Return ServiceEndpoint.CCMServiceClient.CCMLogin(pcErrorMessage)
+            ' The service words a successful login in its own text; the login reads "99" as success.
+            Branch_LD_Connect = ServiceEndpoint.CCMServiceClient.CCMLogin(pcErrorMessage)
+            If Branch_LD_Connect Then pcErrorMessage = "99"
         Catch ex As Exception
             CatchOperations(ex)
         End Try
@@ -126,7 +129,10 @@ Module ModBranchDataCall
         Dim loZipFileOpClient As ZipFileOperation_Client
         Dim ldsTempDs As Data.DataSet
         CheckCommunicationStatus()
-        loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataSet(p_Records, p_Errormessage, BranchConnString)
+        ' The service decrypts each SQL it receives and reads the table name after "|".
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataSet(New ArrayList(p_Records.Cast(Of String).Select(Function(s) CommonCryptoEngine.EncryptSql(s.Replace("¥", "|"))).ToList()), p_Errormessage, BranchConnString)
+        ' The service words a full result in its own text; this module reads "99" as success.
+        If p_Errormessage = "Please refer to the dataset holding the data" Then p_Errormessage = "99"
         ' This uses the same "99" success rule as Branch_LD_DataTable, but a failure here returns
         ' Nothing without writing a log entry.
         If p_Errormessage.Substring(0, 2) <> "99" Then

@@ -691,8 +691,9 @@ Partial Public Class frmLogin
 
                 gLoginType = CType(CtrlUCLoginType.LoginType, LoginType)
 
-                ' The result is kept in lcprConnection, which AfterConnectValidate branches on.
-                lcprConnection = LD_Connect(Me.ctxtUser.Text, Me.cTxtPassword.Text, gcDataString(0), lcErrmsg)
+                ' The result is kept in lcprConnection, which AfterConnectValidate branches on. A Branch
+                ' login connects through the service at the login-type control's address.
+                lcprConnection = LD_Connect(Me.ctxtUser.Text, Me.cTxtPassword.Text, IIf(gLoginType = LoginType.Branch, CtrlUCLoginType.ServiceUri, gcDataString(0)), lcErrmsg)
 
                 If Not (lcErrmsg = "99") Then
 

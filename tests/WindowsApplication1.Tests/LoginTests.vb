@@ -29,7 +29,7 @@ Public Class LoginTests
     End Sub
 
     ''' <summary>Closes the message boxes the program shows while the action runs and gives their captions.</summary>
-    Private Shared Function Answering(action As Action) As List(Of String)
+    Friend Shared Function Answering(action As Action) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
