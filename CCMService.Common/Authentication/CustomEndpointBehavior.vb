@@ -19,10 +19,15 @@ Namespace Authentication
 
         Public Function BeforeSendRequest(ByRef request As Message, channel As System.ServiceModel.IClientChannel) As Object Implements IClientMessageInspector.BeforeSendRequest
             request.Headers.Add(MessageHeader.CreateHeader(UserToken.HeaderName, UserToken.HeaderNamespace, gToken))
-            Return Nothing
+            ' Mono's HTTP transport may resume on the caller's SynchronizationContext; on a form's thread, which
+            ' waits here for the reply, that never runs. The call goes without it and AfterReceiveReply restores it.
+            Dim loContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+            Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+            Return loContext
         End Function
 
         Public Sub AfterReceiveReply(ByRef reply As Message, correlationState As Object) Implements IClientMessageInspector.AfterReceiveReply
+            Threading.SynchronizationContext.SetSynchronizationContext(CType(correlationState, Threading.SynchronizationContext))
         End Sub
 
         Public Sub AddBindingParameters(endpoint As ServiceEndpoint, bindingParameters As BindingParameterCollection) Implements IEndpointBehavior.AddBindingParameters
