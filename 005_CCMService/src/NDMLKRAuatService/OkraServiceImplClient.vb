@@ -258,4 +258,44 @@ Namespace NDMLKRAuatService
             Me.okraCd = okraCd
         End Sub
     End Class
+
+    ''' <summary>
+    ''' The replies of processPanFile and registration have the same shape as the live ones.
+    ''' </summary>
+    <System.ServiceModel.MessageContractAttribute(WrapperName:="processPanFileResponse", WrapperNamespace:="http://common.nsdl.com", IsWrapped:=true)>  _
+    Public Class processPanFileResponse
+        Inherits CCMService.NDMLKRAliveService.processPanFileResponse
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(WrapperName:="registrationResponse", WrapperNamespace:="http://common.nsdl.com", IsWrapped:=true)>  _
+    Public Class registrationResponse
+        Inherits CCMService.NDMLKRAliveService.registrationResponse
+    End Class
+
+    ''' <summary>
+    ''' Test request for registration: the live layout, with okraCdOrMiId in the last position.
+    ''' </summary>
+    <System.ServiceModel.MessageContractAttribute(WrapperName:="registration", WrapperNamespace:="http://common.nsdl.com", IsWrapped:=true)>  _
+    Public Class registrationRequest
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://common.nsdl.com", Order:=0),  _
+         System.Xml.Serialization.XmlElementAttribute("BCC_DE", Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+        Public BCC_DE() As SByte
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://common.nsdl.com", Order:=1),  _
+         System.Xml.Serialization.XmlElementAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+        Public ABB_UY As String
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://common.nsdl.com", Order:=2),  _
+         System.Xml.Serialization.XmlElementAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+        Public CDD_ER As String
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://common.nsdl.com", Order:=3),  _
+         System.Xml.Serialization.XmlElementAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+        Public DRR_KD As String
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://common.nsdl.com", Order:=4),  _
+         System.Xml.Serialization.XmlElementAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+        Public okraCdOrMiId As String
+    End Class
 End Namespace

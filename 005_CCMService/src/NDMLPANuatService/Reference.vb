@@ -384,4 +384,134 @@ Namespace NDMLPANuatService
             Return CType(Me, CCMService.NDMLPANuatService.PANServiceImpl).getPasscodeTestAsync(inValue)
         End Function
     End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class processModificationTestRequest
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="processModificationTest", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.processModificationTestRequestBody
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class panInquiryDetailsRequest
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="panInquiryDetails", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.panInquiryDetailsRequestBody
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class panInquiryDetailsResponse
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="panInquiryDetailsResponse", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.panInquiryDetailsResponseBody
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class panDownloadDetailsRequest
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="panDownloadDetails", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.panDownloadDetailsRequestBody
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class panDownloadDetailsResponse
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="panDownloadDetailsResponse", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.panDownloadDetailsResponseBody
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class panDownloadDetailsCompleteRequest
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="panDownloadDetailsComplete", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.panDownloadDetailsCompleteRequestBody
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class panDownloadDetailsCompleteResponse
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="panDownloadDetailsCompleteResponse", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.panDownloadDetailsCompleteResponseBody
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class getPasscodeRequest
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="getPasscode", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.getPasscodeRequestBody
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class getPasscodeResponse
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="getPasscodeResponse", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.getPasscodeResponseBody
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class processModificationRequest
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="processModification", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.processModificationRequestBody
+    End Class
+
+    <System.ServiceModel.MessageContractAttribute(IsWrapped:=False)> _
+    Public Class processModificationResponse
+
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.webservice.pan.kra.ndml.com/", Name:="processModificationResponse", Order:=0)> _
+        Public Body As CCMService.NDMLPANuatService.processModificationResponseBody
+    End Class
+
+    ' The other operations' bodies carry the same arguments (arg0..arg3, or arg0 and arg1 for getPasscode) and the
+    ' same [return] string as the bodies of the Test operations above.
+
+    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="")> _
+    Public Class panInquiryDetailsRequestBody
+        Inherits CCMService.NDMLPANuatService.processModificationTestRequestBody
+    End Class
+
+    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="")> _
+    Public Class panInquiryDetailsResponseBody
+        Inherits CCMService.NDMLPANuatService.processModificationTestResponseBody
+    End Class
+
+    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="")> _
+    Public Class panDownloadDetailsRequestBody
+        Inherits CCMService.NDMLPANuatService.processModificationTestRequestBody
+    End Class
+
+    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="")> _
+    Public Class panDownloadDetailsResponseBody
+        Inherits CCMService.NDMLPANuatService.processModificationTestResponseBody
+    End Class
+
+    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="")> _
+    Public Class panDownloadDetailsCompleteRequestBody
+        Inherits CCMService.NDMLPANuatService.processModificationTestRequestBody
+    End Class
+
+    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="")> _
+    Public Class panDownloadDetailsCompleteResponseBody
+        Inherits CCMService.NDMLPANuatService.processModificationTestResponseBody
+    End Class
+
+    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="")> _
+    Public Class getPasscodeRequestBody
+        Inherits CCMService.NDMLPANuatService.getPasscodeTestRequestBody
+    End Class
+
+    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="")> _
+    Public Class getPasscodeResponseBody
+        Inherits CCMService.NDMLPANuatService.getPasscodeTestResponseBody
+    End Class
+
+    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="")> _
+    Public Class processModificationRequestBody
+        Inherits CCMService.NDMLPANuatService.processModificationTestRequestBody
+    End Class
+
+    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="")> _
+    Public Class processModificationResponseBody
+        Inherits CCMService.NDMLPANuatService.processModificationTestResponseBody
+    End Class
 End Namespace
