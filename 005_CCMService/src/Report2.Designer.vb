@@ -34,7 +34,7 @@ Partial Class Report2
         Me.XrLine1 = New DevExpress.XtraReports.UI.XRLine()
         Me.XtraTabbedMdiManager1 = New DevExpress.XtraTabbedMdi.XtraTabbedMdiManager(Me.components)
         Me.LayoutConverter1 = New DevExpress.XtraLayout.Converter.LayoutConverter(Me.components)
-        Me.CCMConnection1 = New CCMService.CCMConnection(Me.components)
+        Me.CCMConnection1 = New CCMService.DAL.CCMConnection(Me.components)
         CType(Me.XtraTabbedMdiManager1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
         '
@@ -114,7 +114,7 @@ Partial Class Report2
         'CCMConnection1
         '
         Me.CCMConnection1.ConnectionName = Nothing
-        Me.CCMConnection1.DBType = CCMService.DatabaseType.CCM
+        Me.CCMConnection1.DBType = CCMService.DAL.DatabaseType.CCM
         '
         'Report2
         '
@@ -137,5 +137,5 @@ Partial Class Report2
     Friend WithEvents XrLine1 As DevExpress.XtraReports.UI.XRLine
     Friend WithEvents XtraTabbedMdiManager1 As DevExpress.XtraTabbedMdi.XtraTabbedMdiManager
     Friend WithEvents LayoutConverter1 As DevExpress.XtraLayout.Converter.LayoutConverter
-    Friend WithEvents CCMConnection1 As CCMService.CCMConnection
+    Friend WithEvents CCMConnection1 As CCMService.DAL.CCMConnection
 End Class

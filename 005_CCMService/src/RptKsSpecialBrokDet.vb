@@ -215,6 +215,14 @@ Partial Public Class RptKsSpecialBrokDet
 
     End Sub
 
+    ''' <summary>
+    ''' Connects the report's clsconnection with the login the caller passed (data source, user id,
+    ''' password).
+    ''' </summary>
+    Private Sub getConnectionString()
+        ObjClsConnection.CCMInitconnection(strDataString, usrid, usrpass)
+    End Sub
+
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso (Not components Is Nothing) Then
