@@ -52,6 +52,7 @@ Partial Public Class RptKsSpecialBrokDet
                         ByVal exchange As String, ByVal commonclientcode As String, ByVal ds As DataSet, _
                         ByVal usrid As String, ByVal usrpass As String, ByVal datastring As String, ByVal gcKSINSQL1 As String)
         MyBase.New()
+        InitializeComponent()
 
         Try
             Me.usrid = usrid
