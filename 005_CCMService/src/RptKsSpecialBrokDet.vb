@@ -52,6 +52,7 @@ Partial Public Class RptKsSpecialBrokDet
                         ByVal exchange As String, ByVal commonclientcode As String, ByVal ds As DataSet, _
                         ByVal usrid As String, ByVal usrpass As String, ByVal datastring As String, ByVal gcKSINSQL1 As String)
         MyBase.New()
+        InitializeComponent()
 
         Try
             Me.usrid = usrid
@@ -213,6 +214,14 @@ Partial Public Class RptKsSpecialBrokDet
         End Try
 
 
+    End Sub
+
+    ''' <summary>
+    ''' Connects the report's clsconnection with the login the caller passed (data source, user id,
+    ''' password).
+    ''' </summary>
+    Private Sub getConnectionString()
+        ObjClsConnection.CCMInitconnection(strDataString, usrid, usrpass)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
