@@ -143,4 +143,46 @@ Partial Public Class DataService
         WriteLog(pCategory, pcMessage)
     End Sub
 
+    ' Members that DataService.15.vb, DataService.16.vb and DataService.22.vb use
+    ''' <summary>State of one step of a service request (DataService.15.vb: SwitchReady).</summary>
+    Private Enum ActionStatus
+        PENDING
+        FINISHED
+    End Enum
+    ' The steps SwitchReady runs (set per call) and the states of the check, configuration and upload actions.
+    Private In_Result_Telnet1, In_Result_Telnet2, In_Result_Telnet3, Status_Check, Status_Config, Status_Upload As ActionStatus
+    ' Free values SwitchReady hands to the PKG_SR procedures.
+    Private SR_Value1, SR_Value2, SR_Value3, SR_Value4, SR_Value5 As String
+    ' The service's settings for SwitchReady (the DMS connection, the SR folders, the FTP server it sends the request
+    ' file to) and for PostRequestAsync (the API's address and the key of its replies).
+    Private ReadOnly cntDMS As String = ConfigurationManager.AppSettings("cntDMS")
+    Private ReadOnly SR_SourcePath As String = ConfigurationManager.AppSettings("SR_SourcePath")
+    Private ReadOnly SR_TargetPath As String = ConfigurationManager.AppSettings("SR_TargetPath")
+    Private ReadOnly gcHostname As String = ConfigurationManager.AppSettings("gcHostname")
+    Private ReadOnly gcFTPportnumber As String = ConfigurationManager.AppSettings("gcFTPportnumber")
+    Private ReadOnly gcFTPUserID As String = ConfigurationManager.AppSettings("gcFTPUserID")
+    Private ReadOnly gcFTPUserpassword As String = ConfigurationManager.AppSettings("gcFTPUserpassword")
+    Private ReadOnly strApiUrl As String = ConfigurationManager.AppSettings("strApiUrl")
+    Private ReadOnly secretKey As String = ConfigurationManager.AppSettings("secretKey")
+
+    ''' <summary>
+    ''' Confirms that PKG_SR.UPLOAD_FILE loaded the request file of a serial ("SR_", serial, time) into SR_FILE;
+    ''' otherwise gives the message that becomes the step's status.
+    ''' </summary>
+    Private Function CheckFileUploaded(pcSerial As String) As Tuple(Of Boolean, String)
+        Using loConn As New OracleConnection(cntDMS), loCmd As New OracleCommand("SELECT COUNT(1) FROM SR_FILE WHERE FILE_NAME LIKE :p_name", loConn)
+            loCmd.Parameters.Add("p_name", "SR_" & pcSerial & "%")
+            loConn.Open()
+            If CInt(loCmd.ExecuteScalar()) > 0 Then Return Tuple.Create(True, "")
+        End Using
+        Return Tuple.Create(False, "File of " & pcSerial & " is not uploaded")
+    End Function
+
+    Private Sub WriteLog1(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+    Private Sub LogWriter(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+
 End Class
