@@ -143,4 +143,83 @@ Partial Public Class DataService
         WriteLog(pCategory, pcMessage)
     End Sub
 
+    ' Members that DataService.7.vb (ProcessAccountRouting) and DataService.6.svc.vb (GenerateArchiveFile) use.
+    ' BranchCode is the field that DataService.18.vb declares too (drop it here when that piece joins the build).
+    ' c0c1.. is the connection string ProcessAccountRouting opens and queries with (no file sets it); c8cf.. the text its sections set.
+    Private BranchCode, c0c120142cc89faf85fbfe8b14fd376f9, c8cfd72f1dea08b4c00b9e48e21a51394 As String
+    ' The routing gates and overrides: a section runs while its flag is still "N" and is skipped once it is "Y".
+    Private c47511941c3af6c82e2f83b59ad6a2ecf As String = "N", c1e32000e12f267fd4fd4d4b36dfdd46a As String = "N", c2a1a8cdff5e35058d0027f7d0d8063a4 As String = "N",
+        c074d2d98164d6808f825c1649b15089c As String = "N", c1d77c7472ce1447298a500c0d8aef308 As String = "N", cd2563c17b57f2990dd5f270001a8aa51 As String = "N",
+        c5f1883d432beed379a26b2b5856b1c0d As String = "N", cd4a92c215b880016c8cc52930345c168 As String = "N", c209688335a0389ea4e19be2cc3f3cece As String = "N",
+        c9e4c83e8a017e4bd0a2ee72cd750407c As String = "N", c894c8a4506b4458fdb707fc013aaf4f7 As String = "N"
+
+    Private Sub cc7e8c5b80aa52ab62efd0a91667bfdff(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+
+    ''' <summary>
+    ''' The routing checks look the values up in CMSROUT2, the route table ProcessAccountRouting reads itself (c109 the
+    ''' transaction code, 0 for any; c702 the routed value; c449 the route). A value without a route passes (its flag stays
+    ''' "N"); with routes the check fails with the first route as reason and all of them as "value~route|..." (see drRoute).
+    ''' </summary>
+    Private Function CheckRoutes(poConn As OracleConnection, pnTxCode As Integer, ParamArray paValues() As String) As Tuple(Of Boolean, String, String)
+        Dim lcFirst As String = "", lcRoutes As String = ""
+        For Each lcValue As String In paValues
+            Using loCmd As New OracleCommand("Select c449 FROM CMSROUT2 where c702=:value" & If(pnTxCode = 0, "", " and c109=:code"), poConn)
+                loCmd.Parameters.Add("value", lcValue)
+                If pnTxCode <> 0 Then loCmd.Parameters.Add("code", pnTxCode)
+                Using loReader As OracleDataReader = loCmd.ExecuteReader()
+                    While loReader.Read()
+                        If lcFirst = "" Then lcFirst = loReader(0).ToString()
+                        lcRoutes &= lcValue & "~" & loReader(0).ToString() & "|"
+                    End While
+                End Using
+            End Using
+        Next
+        Return Tuple.Create(lcRoutes = "", lcFirst, lcRoutes)
+    End Function
+    Private Function cb587d2c04e225879a71621929fef6e49(poConn As OracleConnection, pcAccount As String) As Tuple(Of Boolean, String)
+        Dim loCheck = CheckRoutes(poConn, 0, pcAccount)
+        Return Tuple.Create(loCheck.Item1, loCheck.Item2)
+    End Function
+    Private Function c14977b9ef14a3e37bd20d7814393771e(pcQueue As String, poConn As OracleConnection, pcAccount As String, pnTxCode As Integer) As Tuple(Of Boolean, String, String)
+        Return CheckRoutes(poConn, pnTxCode, pcAccount)
+    End Function
+    Private Function cc144cc5d3230474c466914fafa1bd6f0(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pcAba As String, pbEnquiry As Boolean, pcBsbNo As String) As Tuple(Of Boolean, String)
+        ' As the enquiry lookup in ProcessAccountRouting: a 16-character BSB number is looked up by its two halves.
+        Dim lcBsbNo As String = pcBsbNo.Trim
+        Dim loCheck = If(lcBsbNo.Length = 16, CheckRoutes(poConn, pnTxCode, lcBsbNo.Substring(0, 8), lcBsbNo.Substring(8, 8)), CheckRoutes(poConn, pnTxCode, lcBsbNo))
+        Return Tuple.Create(loCheck.Item1, loCheck.Item2)
+    End Function
+    Private Function c59588e8ad4161b16d5c40c9bcc388737(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pcBsbNo As String) As Tuple(Of Boolean, String)
+        Dim loCheck = CheckRoutes(poConn, pnTxCode, pcBsbNo)
+        Return Tuple.Create(loCheck.Item1, loCheck.Item2)
+    End Function
+    Private Function ccda4d251fadcf733d295f8347a88def6(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pcBsbNo As String) As Tuple(Of Boolean, String)
+        Dim loCheck = CheckRoutes(poConn, pnTxCode, pcAccount, pcBsbNo)
+        Return Tuple.Create(loCheck.Item1, loCheck.Item2)
+    End Function
+    Private Function c8a84d7820d873bdabba7d44a7d9bec70(poConn As OracleConnection, pcTxRef As String, pnTxCode As Integer, pcRouteFlag As String) As Tuple(Of Boolean, String, String)
+        Return CheckRoutes(poConn, pnTxCode, pcTxRef)
+    End Function
+    Private Function cc54a21069db219e1efafcaf39c978e2f(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pnTxType As Integer, pcOption As String, pcTxRef As String) As Tuple(Of Boolean, String, String, String)
+        Dim loCheck = CheckRoutes(poConn, pnTxCode, pcAccount, pcTxRef)
+        Return Tuple.Create(loCheck.Item1, pcOption, loCheck.Item2, loCheck.Item3)
+    End Function
+
+    ''' <summary>The print work file of a batch is the zip GenerateArchiveFile built in the work folder: its name once it is there.</summary>
+    Private Function CreateSSPrintWorkFile(pcUserId As String, pcSeqNo As String, pcCmssId As String, poConnection As OracleConnection, pcZipName As String, pcZipPath As String, pcCcmsVId As String, pnCmssVId As Integer) As Tuple(Of Boolean, String)
+        WriteLog(LogCategory.Query, "CreateSSPrintWorkFile() - " & pcCmssId & " - " & pcZipPath)
+        If CheckDownloadedFile(pcZipPath) Then Return Tuple.Create(True, pcZipName)
+        Return Tuple.Create(False, "CreateSSPrintWorkFile() - File Not Found : " & pcZipName)
+    End Function
+
+    ''' <summary>Archives the file GenerateArchiveFile downloaded into "name.zip" beside it in the archive folder.</summary>
+    Private Function CreateArchiveFileSS(pcUserId As String, pcCmssVId As String, pcCmssId As String, pcFileName As String, poConnection As OracleConnection, pbPrintWorkFileOnly As Boolean) As Tuple(Of Boolean, String)
+        Dim lcFile As String = ConfigurationManager.AppSettings("FilePath_ArchiveFile") + "\" + pcFileName
+        WriteLog(LogCategory.Query, "CreateArchiveFileSS() - " & pcCmssId & " - " & lcFile)
+        If New Archive().AddToArchive(lcFile & ".zip", New List(Of String) From {lcFile}) Then Return Tuple.Create(True, pcFileName & ".zip")
+        Return Tuple.Create(False, "CreateArchiveFileSS() - Archive Error : " & pcFileName)
+    End Function
+
 End Class
