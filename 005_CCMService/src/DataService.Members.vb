@@ -143,4 +143,43 @@ Partial Public Class DataService
         WriteLog(pCategory, pcMessage)
     End Sub
 
+    ' Members that DataService.10.vb, DataService.11.vb, DataServiceCCM.vb and DataService_EDB_Enhancement.vb use.
+    ' Company number, user and branch that BuildProcessSql (DataService.10.vb) writes into its statements; no piece sets them.
+    Private mnCompanyNo As Integer
+    Private mcUserId, mcBranchCode As String
+    ' Their log writers, by their own names; all write to the service log.
+    Private Sub writeLogR(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+    Private Sub cls_ErrorLog2_Insert(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+    Private Sub LogMessage(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+
+    ''' <summary>
+    ''' Parameters (DAL form "name|direction|type|value") of the procedure that a screen item's setup names
+    ''' (ProcessScreenProcedures): its result comes back in the first; screen, code, item, key and option go in.
+    ''' False when the setup names no procedure.
+    ''' </summary>
+    Private Function BuildProcedureParams(plstParams As ArrayList, ByRef pcProcName As String, pcProcSetup As String, pcScrID As String, pcCodeID As String, pcItem As String, pcKey As String, pcOption As String) As Boolean
+        pcProcName = Trim(pcProcSetup)
+        If pcProcName = "" Then Return False
+        plstParams.AddRange({"p_result|1|0|", "p_scrid|0|0|" & pcScrID, "p_codeid|0|0|" & pcCodeID, "p_item|0|0|" & pcItem, "p_key|0|0|" & pcKey, "p_option|0|0|" & pcOption})
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Checks an item whose procedure asked for it: the item's procedure runs again on pCon with option "V";
+    ''' its answer after the two-letter code is the message, and it passes when that code is "OK".
+    ''' </summary>
+    Private Function ValidateProcedureResult(pcCodeID As String, pcItem As String, pcProcSetup As String, pcKey As String, pCon As OracleConnection, pcScrID As String) As Tuple(Of String, Boolean)
+        Dim lcProcName As String = ""
+        Dim lstParams As New ArrayList
+        BuildProcedureParams(lstParams, lcProcName, pcProcSetup, pcScrID, pcCodeID, pcItem, pcKey, "V")
+        Dim lcResult As String = gcconnection.LD_ExecProcedureAsync_new(lcProcName, lstParams, 1L, pCon) & ""
+        Return Tuple.Create(Mid(lcResult, 3), lcResult.StartsWith(_COMPARE_MATCH_S))
+    End Function
+
 End Class

@@ -18,3 +18,20 @@ Namespace Common
         Public Const ip_Adderss_url As String = "&gatewayAccessToken="
     End Class
 End Namespace
+
+Namespace Common.Constant
+    ''' <summary>
+    ''' Codes and names of the EMP file transfer (DataService.11.vb reaches them as Constant.*). The answer codes are
+    ''' written with a dash, as CallBackEMP's comments give the gateway's codes (E-100, E-101).
+    ''' </summary>
+    Public Module TransferConstants
+        ''' <summary>Marker of a failed transfer get; GetMerchantServerPath keeps the text from 10 characters after its start.</summary>
+        Public Const TransferGetFailedE201 As String = "E-201"
+        ''' <summary>app_code of each gateway call (upload, authorize, session_token) that succeeded.</summary>
+        Public Const TransferMadeSuccessS102 As String = "S-102"
+        ''' <summary>Procedure that consolidates a batch for CallBackEMP; its answer starts with "E0" on success.</summary>
+        Public Const ProcNameTransferCallBackZip As String = "PROC_TRANSFER_CALLBACK_ZIP"
+        ''' <summary>Separator between the parts of that answer.</summary>
+        Public Const CrLfComma As String = vbCrLf & ","
+    End Module
+End Namespace
