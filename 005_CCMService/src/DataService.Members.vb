@@ -143,4 +143,50 @@ Partial Public Class DataService
         WriteLog(pCategory, pcMessage)
     End Sub
 
+    ' Members that DataService.17.vb and CCManager.svc.vb use
+    ' Result columns and the invalid mark of a safety record, and the entity names ConvertSafetyRecord tells apart.
+    Private Const cDataKey As String = "DATA_KEY", cColumn_Row_Id As String = "ROW_ID", recFile_No As String = "FILE_NO", cInvalid As String = "INVALID"
+    Private Const cEnittySODocument As String = "SODocument", cEnittySONotification As String = "SONotification", cEnittySOCases As String = "SOCases",
+        cEnittySOClaimAdminDocs As String = "SOClaimAdminDocs", cEnittysoClmPaymentsDocuments As String = "SOClmPaymentsDocuments", cEnittysoClmPayments As String = "SOClmPayments"
+    ''' <summary>The SQL of each query, read once from its file in the query template folder (PathQueryTemplate).</summary>
+    Private Shared ReadOnly mMetaDataCache As New Concurrent.ConcurrentDictionary(Of String, String)
+
+    ''' <summary>True when the query's SQL is cached; the first call reads its template file.</summary>
+    Private Function CreateMetaDataCache(pcQueryName As String) As Boolean
+        If mMetaDataCache.ContainsKey(pcQueryName) Then Return True
+        Dim lcFile As String = GetQueryTemplatePath(pcQueryName)
+        If Not File.Exists(lcFile) Then Return False
+        mMetaDataCache(pcQueryName) = File.ReadAllText(lcFile)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Runs the cached query on the given connection with the record's values bound by name (:infor_data, :entityname,
+    ''' :node1 .. :node6, :eventtype). Gives the table and "", or Nothing and the error.
+    ''' </summary>
+    Private Function LoadAppDataTable(pcQueryName As String, pcInforData As String, pcEntityName As String, pcNode1 As String, pcNode2 As String, pcNode3 As String, pcNode4 As String, pcNode5 As String, pcNode6 As String, poConnection As OracleConnection, pcEventType As String) As Tuple(Of DataTable, String)
+        Try
+            Using loCommand As New OracleCommand(mMetaDataCache(pcQueryName), poConnection) With {.BindByName = True}, loAdapter As New OracleDataAdapter(loCommand)
+                Dim laValues As String() = {pcInforData, pcEntityName, pcNode1, pcNode2, pcNode3, pcNode4, pcNode5, pcNode6, pcEventType}
+                Dim laNames As String() = {"infor_data", "entityname", "node1", "node2", "node3", "node4", "node5", "node6", "eventtype"}
+                For i As Integer = 0 To laNames.Length - 1
+                    loCommand.Parameters.Add(laNames(i), laValues(i))
+                Next
+                Dim loTable As New DataTable
+                loAdapter.Fill(loTable)
+                Return Tuple.Create(loTable, String.Empty)
+            End Using
+        Catch ex As Exception
+            LogException(LogCategory.Exception, "LoadAppDataTable " & pcQueryName & " : " & ex.Message)
+            Return New Tuple(Of DataTable, String)(Nothing, ex.Message)
+        End Try
+    End Function
+
+    Private Sub LogException(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+    Private Sub WriteErrorLog(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+
 End Class

@@ -17,4 +17,32 @@ Namespace Common
         Public Const Token_Url As String = "&token="
         Public Const ip_Adderss_url As String = "&gatewayAccessToken="
     End Class
+
+    ''' <summary>Texts, result codes and procedure parameters of the service's NLDACMS update (CCManager.svc.vb).</summary>
+    Public NotInheritable Class Constants
+        Private Sub New()
+        End Sub
+
+        Public Const NLDACMS_TOKEN_FAILED As String = "NLDACMS get token failed: "
+        Public Const NLDACMS_UPDATEPERSONALINFO As String = "NLDACMS update personal info failed, requestorOrg: "
+        Public Const EXCEPTION_STR As String = " Exception: "
+        Public Const EX_STACK_TRACE As String = " StackTrace: "
+        ''' <summary>Start of a DAL procedure's result on success.</summary>
+        Public Const ERROR_CODE_SUCCESS As String = "OK"
+        ''' <summary>The procedure that records a request's error, with its parameters in the DAL's "name|direction|type|value" form.</summary>
+        Public Const DCCM_PROCESS_MESSAGE_ID As String = "PKG_DCCM.PROC_PROCESS_MESSAGE_ID"
+        ''' <summary>Its output: the result code followed by the message.</summary>
+        Public Const ERROR_CODE_KEY As String = "OV_ERROR_CODE|1|0|"
+        ''' <summary>Its input: the order of date and time in the request's transaction id.</summary>
+        Public Const DATE_TIME_ORDER As String = "IV_DATE_TIME_ORDER|0|0|YYYYMMDDHH24MISS"
+    End Class
+
+    ''' <summary>SQL of the service's NLDACMS update; the caller appends the request's key.</summary>
+    Public NotInheritable Class CommandSql
+        Private Sub New()
+        End Sub
+
+        ''' <summary>The document (attachment) of a request.</summary>
+        Public Const SELECT_DOCIFNO As String = "SELECT attachment FROM dccm_request_doc WHERE request_key = "
+    End Class
 End Namespace
