@@ -184,10 +184,10 @@ Partial Public Class DataService
     Private Sub LogWriter(pCategory As LogCategory, pcMessage As String)
         WriteLog(pCategory, pcMessage)
     End Sub
+
     ' Members that DataService.7.vb (ProcessAccountRouting) and DataService.6.svc.vb (GenerateArchiveFile) use.
-    ' BranchCode is the field that DataService.18.vb declares too (drop it here when that piece joins the build).
     ' c0c1.. is the connection string ProcessAccountRouting opens and queries with (no file sets it); c8cf.. the text its sections set.
-    Private BranchCode, c0c120142cc89faf85fbfe8b14fd376f9, c8cfd72f1dea08b4c00b9e48e21a51394 As String
+    Private c0c120142cc89faf85fbfe8b14fd376f9, c8cfd72f1dea08b4c00b9e48e21a51394 As String
     ' The routing gates and overrides: a section runs while its flag is still "N" and is skipped once it is "Y".
     Private c47511941c3af6c82e2f83b59ad6a2ecf As String = "N", c1e32000e12f267fd4fd4d4b36dfdd46a As String = "N", c2a1a8cdff5e35058d0027f7d0d8063a4 As String = "N",
         c074d2d98164d6808f825c1649b15089c As String = "N", c1d77c7472ce1447298a500c0d8aef308 As String = "N", cd2563c17b57f2990dd5f270001a8aa51 As String = "N",
@@ -195,18 +195,6 @@ Partial Public Class DataService
         c9e4c83e8a017e4bd0a2ee72cd750407c As String = "N", c894c8a4506b4458fdb707fc013aaf4f7 As String = "N"
 
     Private Sub cc7e8c5b80aa52ab62efd0a91667bfdff(pCategory As LogCategory, pcMessage As String)
-    ' Members that DataService.10.vb, DataService.11.vb, DataServiceCCM.vb and DataService_EDB_Enhancement.vb use.
-    ' Company number, user and branch that BuildProcessSql (DataService.10.vb) writes into its statements; no piece sets them.
-    Private mnCompanyNo As Integer
-    Private mcUserId, mcBranchCode As String
-    ' Their log writers, by their own names; all write to the service log.
-    Private Sub writeLogR(pCategory As LogCategory, pcMessage As String)
-        WriteLog(pCategory, pcMessage)
-    End Sub
-    Private Sub cls_ErrorLog2_Insert(pCategory As LogCategory, pcMessage As String)
-        WriteLog(pCategory, pcMessage)
-    End Sub
-    Private Sub LogMessage(pCategory As LogCategory, pcMessage As String)
         WriteLog(pCategory, pcMessage)
     End Sub
 
@@ -273,6 +261,24 @@ Partial Public Class DataService
         WriteLog(LogCategory.Query, "CreateArchiveFileSS() - " & pcCmssId & " - " & lcFile)
         If New Archive().AddToArchive(lcFile & ".zip", New List(Of String) From {lcFile}) Then Return Tuple.Create(True, pcFileName & ".zip")
         Return Tuple.Create(False, "CreateArchiveFileSS() - Archive Error : " & pcFileName)
+    End Function
+
+    ' Members that DataService.10.vb, DataService.11.vb, DataServiceCCM.vb and DataService_EDB_Enhancement.vb use.
+    ' Company number, user and branch that BuildProcessSql (DataService.10.vb) writes into its statements; no piece sets them.
+    Private mnCompanyNo As Integer
+    Private mcUserId, mcBranchCode As String
+    ' Their log writers, by their own names; all write to the service log.
+    Private Sub writeLogR(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+    Private Sub cls_ErrorLog2_Insert(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+    Private Sub LogMessage(pCategory As LogCategory, pcMessage As String)
+        WriteLog(pCategory, pcMessage)
+    End Sub
+
+    ''' <summary>
     ''' Parameters (DAL form "name|direction|type|value") of the procedure that a screen item's setup names
     ''' (ProcessScreenProcedures): its result comes back in the first; screen, code, item, key and option go in.
     ''' False when the setup names no procedure.
@@ -281,6 +287,21 @@ Partial Public Class DataService
         pcProcName = Trim(pcProcSetup)
         If pcProcName = "" Then Return False
         plstParams.AddRange({"p_result|1|0|", "p_scrid|0|0|" & pcScrID, "p_codeid|0|0|" & pcCodeID, "p_item|0|0|" & pcItem, "p_key|0|0|" & pcKey, "p_option|0|0|" & pcOption})
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Checks an item whose procedure asked for it: the item's procedure runs again on pCon with option "V";
+    ''' its answer after the two-letter code is the message, and it passes when that code is "OK".
+    ''' </summary>
+    Private Function ValidateProcedureResult(pcCodeID As String, pcItem As String, pcProcSetup As String, pcKey As String, pCon As OracleConnection, pcScrID As String) As Tuple(Of String, Boolean)
+        Dim lcProcName As String = ""
+        Dim lstParams As New ArrayList
+        BuildProcedureParams(lstParams, lcProcName, pcProcSetup, pcScrID, pcCodeID, pcItem, pcKey, "V")
+        Dim lcResult As String = gcconnection.LD_ExecProcedureAsync_new(lcProcName, lstParams, 1L, pCon) & ""
+        Return Tuple.Create(Mid(lcResult, 3), lcResult.StartsWith(_COMPARE_MATCH_S))
+    End Function
+
     ' Members that DataService.17.vb and CCManager.svc.vb use
     ' Result columns and the invalid mark of a safety record, and the entity names ConvertSafetyRecord tells apart.
     Private Const cDataKey As String = "DATA_KEY", cColumn_Row_Id As String = "ROW_ID", recFile_No As String = "FILE_NO", cInvalid As String = "INVALID"
@@ -299,17 +320,6 @@ Partial Public Class DataService
     End Function
 
     ''' <summary>
-    ''' Checks an item whose procedure asked for it: the item's procedure runs again on pCon with option "V";
-    ''' its answer after the two-letter code is the message, and it passes when that code is "OK".
-    ''' </summary>
-    Private Function ValidateProcedureResult(pcCodeID As String, pcItem As String, pcProcSetup As String, pcKey As String, pCon As OracleConnection, pcScrID As String) As Tuple(Of String, Boolean)
-        Dim lcProcName As String = ""
-        Dim lstParams As New ArrayList
-        BuildProcedureParams(lstParams, lcProcName, pcProcSetup, pcScrID, pcCodeID, pcItem, pcKey, "V")
-        Dim lcResult As String = gcconnection.LD_ExecProcedureAsync_new(lcProcName, lstParams, 1L, pCon) & ""
-        Return Tuple.Create(Mid(lcResult, 3), lcResult.StartsWith(_COMPARE_MATCH_S))
-    End Function
-
     ''' Runs the cached query on the given connection with the record's values bound by name (:infor_data, :entityname,
     ''' :node1 .. :node6, :eventtype). Gives the table and "", or Nothing and the error.
     ''' </summary>
