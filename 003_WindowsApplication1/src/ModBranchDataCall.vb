@@ -75,7 +75,8 @@ Module ModBranchDataCall
 
     Friend Function Branch_LD_Execute(p_SQL As String) As String
         CheckCommunicationStatus()
-        Return ServiceEndpoint.CCMServiceClient.ExecuteQuery(p_SQL, BranchConnString)
+        ' The service decrypts the SQL it receives.
+        Return ServiceEndpoint.CCMServiceClient.ExecuteQuery(CommonCryptoEngine.EncryptSql(p_SQL), BranchConnString)
     End Function
 
     Friend Function Branch_LD_Scalar(p_SQL As String) As String
@@ -102,7 +103,9 @@ Module ModBranchDataCall
         CheckCommunicationStatus()
         ' On this path the SQL is encrypted before it is written to the log.
         If ConfigurationManager.AppSettings("WriteLog") = "Y" Then WriteLog(LogCategory.SQL, CryptingEngine.Encrypt(p_SQL))
-        loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataTable(p_SQL, p_Errormessage)
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataTable(CommonCryptoEngine.EncryptSql(p_SQL), p_Errormessage)
+        ' The service decrypts the SQL and words a found result in its own text, which this module reads as "99".
+        If p_Errormessage.StartsWith("Number of record found") Then p_Errormessage = "99"
         ' A message starting with "99" means success. Anything else is a two-character code
         ' followed by text, so "12Timeout" shows "Timeout". The message must be at least two
         ' characters long.
@@ -163,7 +166,8 @@ Module ModBranchDataCall
         Dim loZipFileOpClient As ZipFileOperation_Client
 
         CheckCommunicationStatus()
-        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, pTempTables, pcErrMessage, BranchConnString)
+        ' As in Branch_LD_DataSet, the service decrypts each temp table's SQL and reads its name after "|".
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, New ArrayList(pTempTables.Cast(Of String).Select(Function(s) CommonCryptoEngine.EncryptSql(s.Replace("¥", "|"))).ToList()), pcErrMessage, BranchConnString)
 
         ' Codes 99, 97, 96 and 95 all carry a result to unpack. Any other code returns Nothing.
         If pcErrMessage.ToString.Substring(0, 2) = "99" Or pcErrMessage.ToString.Substring(0, 2) = "97" Or pcErrMessage.ToString.Substring(0, 2) = "96" Or pcErrMessage.ToString.Substring(0, 2) = "95" Then

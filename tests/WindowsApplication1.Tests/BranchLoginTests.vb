@@ -49,8 +49,11 @@ Public Class BranchLoginTests
                 Dim loClient As WindowsApplication1.DataProxy.DataServiceClient = Program.GetType("WindowsApplication1.ServiceEndpoint").GetField("CCMServiceClient").GetValue(Nothing)
                 Dim loUnzip As New WindowsApplication1.ZipFileOperation_Client()
                 Dim lcError As String = ""
-                Dim loUser = loClient.GetDataTable(CCMService.Common.CommonCryptoEngine.EncryptSql("SELECT username FROM user_users¬1"), lcError)
-                Assert.Equal("CCMADMIN", loUnzip.ZipFileAsDataTable(loUser).Rows(0)(0).ToString().ToUpperInvariant())
+                ' The program's own data call, which on a Branch login goes through the proxy's GetDataTable.
+                Dim laArgs() As Object = {"SELECT username FROM user_users", "", "", "", ""}
+                Dim loUser As Data.DataTable = Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, laArgs)
+                Assert.Equal("99", laArgs(4))
+                Assert.Equal("CCMADMIN", loUser.Rows(0)(0).ToString().ToUpperInvariant())
                 Dim loParams As New ArrayList From {"p_result|1|0|", "p_operator|0|1|CCMADMIN", "p_menu|1|1|"}
                 Dim loTemp As New ArrayList From {CCMService.Common.CommonCryptoEngine.EncryptSql("SELECT ccontrolname FROM tblmenu WHERE coperator = 'CCMADMIN'|MENU")}
                 Dim loMenu = loClient.ExecuteProcedureTemp("sp_getmenu", loParams, 1, loTemp, lcError, "Data Source=CCM;User Id=ccmadmin;Password=Ccm12345;")
