@@ -18,8 +18,9 @@ Public Class BranchLoginTests
         Dim lcExe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
         Dim loStart As New ProcessStartInfo("mono", """" & lcExe & """") With {.UseShellExecute = False, .WorkingDirectory = Path.GetDirectoryName(lcExe)}
         loStart.EnvironmentVariables("MONO_IOMAP") = "all"
-        ' The replies unzip under the program's base directory, which the test runner gives without its ending separator.
-        Dim lcOut As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput") & Path.DirectorySeparatorChar
+        ' The replies unzip under the program's base directory, which the test runner gives without its ending separator;
+        ' the folder is written as the program writes it (Utility.XMLDirectory).
+        Dim lcOut As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput\")
         Directory.CreateDirectory(lcOut)
         GetType(WindowsApplication1.Utility).GetField("XMLDirectory").SetValue(Nothing, lcOut)
         Using loHost As Process = Process.Start(loStart)

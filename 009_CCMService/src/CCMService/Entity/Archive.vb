@@ -140,9 +140,9 @@ Public Class Archive
 
             '上書きエントリーの脆弱性0006
             Dim DestinationFullPath As String = Path.GetFullPath(DestinationFile)
-            ' Trimming first means "C:\out" and "C:\out\" both become "C:\out\" with exactly one
-            ' separator.
-            Dim DestinationDirFullPath As String = Path.GetFullPath(DestinationDirectory.TrimEnd(Path.DirectorySeparatorChar)) & Path.DirectorySeparatorChar
+            ' Trimming the full path means "C:\out" and "C:\out\" both become "C:\out\" with exactly one
+            ' separator, also where the full path turns a given "\" into the separator.
+            Dim DestinationDirFullPath As String = Path.GetFullPath(DestinationDirectory).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
             ' The trailing separator stops "C:\out" from matching "C:\output\x"; entries resolving
             ' outside the folder, such as "..\x", are skipped with False.
             If Not DestinationFullPath.StartsWith(DestinationDirFullPath, StringComparison.OrdinalIgnoreCase) Then
