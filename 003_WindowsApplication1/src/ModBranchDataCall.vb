@@ -132,8 +132,7 @@ Module ModBranchDataCall
         Dim loZipFileOpClient As ZipFileOperation_Client
         Dim ldsTempDs As Data.DataSet
         CheckCommunicationStatus()
-        ' The service decrypts each SQL it receives and reads the table name after "|".
-        loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataSet(New ArrayList(p_Records.Cast(Of String).Select(Function(s) CommonCryptoEngine.EncryptSql(s.Replace("¥", "|"))).ToList()), p_Errormessage, BranchConnString)
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataSet(EncryptedQueries(p_Records), p_Errormessage, BranchConnString)
         ' The service words a full result in its own text; this module reads "99" as success.
         If p_Errormessage = "Please refer to the dataset holding the data" Then p_Errormessage = "99"
         ' This uses the same "99" success rule as Branch_LD_DataTable, but a failure here returns
@@ -154,6 +153,14 @@ Module ModBranchDataCall
 
     End Function
 
+    ''' <summary>
+    ''' The queries as the service reads them: each encrypted, with the table name after "|" where the client
+    ''' writes "¥".
+    ''' </summary>
+    Private Function EncryptedQueries(paQueries As ArrayList) As ArrayList
+        Return New ArrayList(paQueries.Cast(Of String).Select(Function(s) CommonCryptoEngine.EncryptSql(s.Replace("¥", "|"))).ToList())
+    End Function
+
     Friend Function Branch_LD_ExecProcedure(p_SPName As String, p_Parameter As ArrayList, p_CalledFrom As Long) As String
         CheckCommunicationStatus()
         Return ServiceEndpoint.CCMServiceClient.ExecuteProcedure(p_SPName, p_Parameter, p_CalledFrom, BranchConnString)
@@ -166,8 +173,7 @@ Module ModBranchDataCall
         Dim loZipFileOpClient As ZipFileOperation_Client
 
         CheckCommunicationStatus()
-        ' As in Branch_LD_DataSet, the service decrypts each temp table's SQL and reads its name after "|".
-        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, New ArrayList(pTempTables.Cast(Of String).Select(Function(s) CommonCryptoEngine.EncryptSql(s.Replace("¥", "|"))).ToList()), pcErrMessage, BranchConnString)
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, EncryptedQueries(pTempTables), pcErrMessage, BranchConnString)
 
         ' Codes 99, 97, 96 and 95 all carry a result to unpack. Any other code returns Nothing.
         If pcErrMessage.ToString.Substring(0, 2) = "99" Or pcErrMessage.ToString.Substring(0, 2) = "97" Or pcErrMessage.ToString.Substring(0, 2) = "96" Or pcErrMessage.ToString.Substring(0, 2) = "95" Then
