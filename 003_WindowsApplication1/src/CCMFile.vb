@@ -42,7 +42,7 @@ Public Class CCMFile
 
             Return True
         Catch ex As Exception
-            frmDisplayLog.Logger.Log(ex, Nothing)
+            CatchOperations(ex, Nothing)
             Return False
         End Try
     End Function

@@ -44,7 +44,7 @@ Public Class FirmExistence
     ''' pcControl is a TextEdit, where pcCode and pcName carry the values by reference, or a grid
     ''' view, where they name columns of the focused row.
     ''' </summary>
-    Public Function CodeExitsInFirm_Common(ByRef pcCode, ByRef pcName, pcTableName As String, pcCodeName As String, pcControl) As Boolean
+    Public Function CodeExitsInFirm_Common(ByRef pcCode As Object, ByRef pcName As Object, pcTableName As String, pcCodeName As String, pcControl As Object) As Boolean
         Dim lcMessage, lcFirmNumber As String
         Dim loDatTmp As New DataTable
         If TypeOf (pcControl) Is DevExpress.XtraEditors.TextEdit Then
@@ -129,7 +129,7 @@ Public Class FirmExistence
         End With
     End Sub
 
-    Public Sub CodeExitsInFirm_ShowMessage(ByRef pcCode, ByRef pcName, pcControl, pcMsg As String)
+    Public Sub CodeExitsInFirm_ShowMessage(ByRef pcCode As Object, ByRef pcName As Object, pcControl As Object, pcMsg As String)
         If TypeOf (pcControl) Is DevExpress.XtraEditors.TextEdit Then
             moFormObj.moCcmTooltip.ShowToolTip(pcControl, pcMsg)
         Else
@@ -138,7 +138,7 @@ Public Class FirmExistence
         SetTxt(pcCode, pcName, Nothing, Nothing, pcControl)
     End Sub
 
-    Public Sub SetTxt(ByRef pcCode, ByRef pcName, Optional pcCodeValue As String = Nothing, Optional pcNameValue As String = Nothing, Optional ByRef pControl = Nothing)
+    Public Sub SetTxt(ByRef pcCode As Object, ByRef pcName As Object, Optional pcCodeValue As String = Nothing, Optional pcNameValue As String = Nothing, Optional ByRef pControl As Object = Nothing)
         ' Nothing becomes an empty string, so a call without values clears both fields.
         Dim lcCode = IIf(pcCodeValue Is Nothing, String.Empty, pcCodeValue)
         Dim lcName = IIf(pcNameValue Is Nothing, String.Empty, pcNameValue)

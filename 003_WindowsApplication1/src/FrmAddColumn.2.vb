@@ -8,6 +8,24 @@ Imports System.Reflection
 ''' apart.
 ''' </summary>
 Public Class FrmAddColumn 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents hleExit As DevExpress.XtraEditors.HyperLinkEdit
+    Friend WithEvents GrpDetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents stccFirmMaster As DevExpress.XtraEditors.StyleController
+    Friend WithEvents LblLayout As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents hleSave As DevExpress.XtraEditors.HyperLinkEdit
+    Friend WithEvents nTxtWidth As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cTxtCaption As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LblSummary As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cBoSummary As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cBocolumnType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lBlColumnType As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cBoLayoutName As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LblLayoutName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cBoColumnName As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents hLeDelete As DevExpress.XtraEditors.HyperLinkEdit
     Private Sub hleExit_OpenLink(sender As Object, e As DevExpress.XtraEditors.Controls.OpenLinkEventArgs) Handles hleExit.OpenLink
         Me.Close()
     End Sub

@@ -5,6 +5,11 @@ Option Compare Text
 ''' fields and pnNetPosition after it closes.
 ''' </summary>
 Public Class FrmCommonBrowse
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents grconBrowse As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwBrowse As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents stccAgentMaster As DevExpress.XtraEditors.StyleController
+    Public pcBrowseoption As String 'indicates whether the combobox selection of the combobox is passed in the form.
     Public pcBrowQuery As String
     Public pcBrowRetString As String
     Public pcBrowRetStringifsc As String

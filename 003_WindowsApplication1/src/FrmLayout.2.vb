@@ -10,6 +10,19 @@ Imports System.Reflection
 Imports System.Timers
 
 Public Class FrmLayout
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents GrpDetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LblLayout As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cTxtUserName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lBLUserName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents nTxtReportcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LblCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents stccFirmMaster As DevExpress.XtraEditors.StyleController
+    Friend WithEvents hleExit As DevExpress.XtraEditors.HyperLinkEdit
+    Friend WithEvents hleSave As DevExpress.XtraEditors.HyperLinkEdit
+    Friend WithEvents CboLayoutName As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents chkIsDefault As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblIsDefault As DevExpress.XtraEditors.LabelControl
 
     Private mnReportid As Integer
     Private mcXmlFileName As String

@@ -32,8 +32,6 @@ Imports DevExpress.XtraScheduler.Localization
 
 Partial Public Class clsReport
 
-    Public Property p_bRecordfound As Boolean
-
 #Region "UIDlReports"
 
     ''' <summary>

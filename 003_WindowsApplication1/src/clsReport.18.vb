@@ -4,10 +4,6 @@ Imports CCMUpdate.tblauditlogAudit
 
 Partial Public Class clsReport
 
-    ''' <summary>
-    ''' Each report method sets this from the outcome of its query: True when rows came back.
-    ''' </summary>
-    Public Property p_bRecordfound As Boolean
 
     ''' <summary>
     ''' Returns re-KYC field changes whose ddate falls within the From and To days. The query is

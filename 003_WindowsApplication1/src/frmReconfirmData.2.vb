@@ -1,6 +1,8 @@
 Option Compare Text
 
 Public Class frmReconfirmData
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents ctxtValue As DevExpress.XtraEditors.TextEdit
     Public mcoption As String = ""
     Public mcvalue As String = ""
     Dim mctext As String = ""

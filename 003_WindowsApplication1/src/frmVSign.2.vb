@@ -12,6 +12,16 @@ Imports System.XML
 
 
 Public Class frmVSign
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PictureEdit1 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdRotate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl6 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ZoomTrackBarControl1 As DevExpress.XtraEditors.ZoomTrackBarControl
+    Friend WithEvents CmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
     Dim fileinfo As String = ""
     Dim moLdcommFunc As New LDcommonFunctions
     Dim dt As New DataTable
@@ -32,7 +42,7 @@ Public Class frmVSign
     ''' table do not affect stepping.
     ''' </summary>
     Public Function loadimage(ByVal str As String, ByVal dtnew As DataTable, ByVal innertabname As String)
-        Dim im As Image = Drawing.Image.FromFile(str)
+        Dim im As Image = System.Drawing.Image.FromFile(str)
         PictureEdit1.Image = im
         fileinfo = str
         dt = dtnew.Copy()
@@ -40,14 +50,14 @@ Public Class frmVSign
     End Function
 
     Public Function loadoldimage(ByVal str As String, ByVal dtnew As DataTable)
-        Dim im As Image = Drawing.Image.FromFile(str)
+        Dim im As Image = System.Drawing.Image.FromFile(str)
         PictureEdit1.Image = im
         fileinfo = str
         dt = dtnew.Copy()
     End Function
 
     Public Function loadimagefromfile(ByVal lcfilepath As String)
-        Dim im As Image = Drawing.Image.FromFile(lcfilepath)
+        Dim im As Image = System.Drawing.Image.FromFile(lcfilepath)
         PictureEdit1.Image = im
     End Function
     Public Function ShowscannedBosign(ByVal lnclnumber As Integer, ByVal lcOption As String, Optional ByVal bool As Boolean = False)
@@ -227,7 +237,7 @@ Public Class frmVSign
                     str = dt.Rows(i)("ImagepathForm").ToString.Trim
                     If str <> "" Then
                         PictureEdit1.Image = Nothing
-                        Dim im As Image = Drawing.Image.FromFile(str)
+                        Dim im As Image = System.Drawing.Image.FromFile(str)
                         PictureEdit1.Image = im
                     End If
                 End If
@@ -237,7 +247,7 @@ Public Class frmVSign
                     str = dt.Rows(i)("ImagepathDoc").ToString.Trim
                     If str <> "" Then
                         PictureEdit1.Image = Nothing
-                        Dim im As Image = Drawing.Image.FromFile(str)
+                        Dim im As Image = System.Drawing.Image.FromFile(str)
                         PictureEdit1.Image = im
 
                     End If

@@ -346,6 +346,41 @@ Namespace DevExpress.XtraEditors
                 SetItemChecked(i, False)
             Next
         End Sub
+
+        ''' <summary>Items whose own check state (CheckedListBoxItem) is kept when they are added.</summary>
+        Public Class ItemCollection
+            Inherits CheckedListBox.ObjectCollection
+            Public Sub New(owner As CheckedListBox)
+                MyBase.New(owner)
+            End Sub
+            Public Shadows Function Add(item As Object) As Integer
+                Dim c = TryCast(item, CheckedListBoxItem)
+                If c IsNot Nothing Then Return MyBase.Add(item, c.CheckState)
+                Return MyBase.Add(item)
+            End Function
+        End Class
+        Protected Overrides Function CreateItemCollection() As ListBox.ObjectCollection
+            Return New ItemCollection(Me)
+        End Function
+        Public Shadows ReadOnly Property Items As ItemCollection
+            Get
+                Return DirectCast(MyBase.Items, ItemCollection)
+            End Get
+        End Property
+
+        ''' <summary>Raised when the user checks or unchecks an item, with its index and new state.</summary>
+        Public Shadows Event ItemCheck As DevExpress.XtraEditors.Controls.ItemCheckEventHandler
+        Protected Overrides Sub OnItemCheck(ice As System.Windows.Forms.ItemCheckEventArgs)
+            MyBase.OnItemCheck(ice)
+            RaiseEvent ItemCheck(Me, New DevExpress.XtraEditors.Controls.ItemCheckEventArgs(ice.Index, ice.NewValue))
+        End Sub
+
+        ''' <summary>The value of the item at index (a CheckedListBoxItem's Value).</summary>
+        Public Function GetDisplayItemValue(index As Integer) As Object
+            If index < 0 OrElse index >= MyBase.Items.Count Then Return Nothing
+            Dim item = MyBase.Items(index)
+            Return If(TypeOf item Is CheckedListBoxItem, DirectCast(item, CheckedListBoxItem).Value, item)
+        End Function
     End Class
 
     ''' <summary>Two panels with a splitter.</summary>

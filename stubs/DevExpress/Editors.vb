@@ -246,6 +246,31 @@ Namespace DevExpress.XtraEditors
             MyBase.OnEnabledChanged(e)
             If Not Enabled AndAlso Inner IsNot Nothing Then Item.AppearanceDisabled.ApplyTo(Inner)
         End Sub
+
+        Private _customDisplayText As CustomDisplayTextEventHandler
+        ''' <summary>Raised when the editor's text for a value is made: Properties.CustomDisplayText with this editor as sender.</summary>
+        Public Custom Event CustomDisplayText As CustomDisplayTextEventHandler
+            AddHandler(value As CustomDisplayTextEventHandler)
+                If _customDisplayText Is Nothing Then AddHandler Item.CustomDisplayText, AddressOf OnCustomDisplayText
+                _customDisplayText = CType([Delegate].Combine(_customDisplayText, value), CustomDisplayTextEventHandler)
+            End AddHandler
+            RemoveHandler(value As CustomDisplayTextEventHandler)
+                _customDisplayText = CType([Delegate].Remove(_customDisplayText, value), CustomDisplayTextEventHandler)
+            End RemoveHandler
+            RaiseEvent(sender As Object, e As CustomDisplayTextEventArgs)
+                If _customDisplayText IsNot Nothing Then _customDisplayText(sender, e)
+            End RaiseEvent
+        End Event
+        Private Sub OnCustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs)
+            RaiseEvent CustomDisplayText(Me, e)
+        End Sub
+        ''' <summary>Holds back the editor's layout while its text is recomputed.</summary>
+        Public Sub BeginUpdate()
+            SuspendLayout()
+        End Sub
+        Public Sub EndUpdate()
+            ResumeLayout()
+        End Sub
     End Class
 
     ''' <summary>A one-line text editor on a TextBox.</summary>

@@ -1144,6 +1144,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 c.Width = CInt(r("Width"))
             Next
         End Sub
+        ''' <summary>The width that fits a column's header and cell texts; the column keeps its width.</summary>
+        Public Function CalcColumnBestWidth(column As GridColumn) As Integer
+            Dim old = column.Width
+            BestFitColumn(column)
+            Dim width = column.Width
+            column.Width = old
+            Return width
+        End Function
     End Class
 End Namespace
 

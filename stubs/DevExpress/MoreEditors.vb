@@ -59,6 +59,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function CreateEditor() As BaseEdit
             Return New GridLookUpEdit()
         End Function
+        ''' <summary>Editors that the popup view's columns use.</summary>
+        Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
     End Class
 
     Public Class RepositoryItemGridLookUpEdit
@@ -172,6 +174,10 @@ Namespace DevExpress.XtraEditors
             If Properties.RaiseOpenLink(Me, e) OrElse e.Handled Then Return
             Dim target = Convert.ToString(e.EditValue)
             If target <> "" Then Process.Start(target)
+        End Sub
+        ''' <summary>Opens the editor's link as a click does (OpenLink first).</summary>
+        Public Sub ShowBrowser()
+            ShowLink()
         End Sub
     End Class
 

@@ -412,5 +412,14 @@ Namespace DevExpress.XtraEditors
         Public Property Middle As Integer = 50
         Public Property SmallChange As Integer = 1
         Public Property LargeChange As Integer = 10
+        Public Property Alignment As DevExpress.Utils.VertAlignment
+        Public Property ScrollThumbStyle As DevExpress.XtraEditors.Repository.ScrollThumbStyle
     End Class
+End Namespace
+
+Namespace DevExpress.XtraEditors.Repository
+    Public Enum ScrollThumbStyle
+        Rectangle
+        ArrowDownRight
+    End Enum
 End Namespace

@@ -609,6 +609,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function CreateEditor() As BaseEdit
             Return New PictureEdit()
         End Function
+        Public Property ShowScrollBars As Boolean
     End Class
 
     Public Class RepositoryItemProgressBar

@@ -776,11 +776,21 @@ Namespace DevExpress.Utils.Menu
         Friend Sub PerformClick()
             RaiseEvent Click(Me, EventArgs.Empty)
         End Sub
+        ''' <summary>Clicks the item from code, as a key shortcut does.</summary>
+        Public Sub GenerateClickEvent()
+            PerformClick()
+        End Sub
     End Class
 
     Public Class DXMenuCheckItem
         Inherits DXMenuItem
         Public Property Checked As Boolean
+        Public Sub New()
+        End Sub
+        Public Sub New(caption As String, isChecked As Boolean, image As Image, click As EventHandler)
+            MyBase.New(caption, click)
+            Checked = isChecked : Me.Image = image
+        End Sub
     End Class
 
     ''' <summary>A context menu shown through a WinForms ContextMenuStrip.</summary>

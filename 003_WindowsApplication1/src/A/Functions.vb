@@ -98,9 +98,6 @@ Partial Module Functions
     Private Const MAX_BUFFER As Integer = 4096
     Public ReportTitle As String
     Public ClientMasterForm As WindowsApplication1.FrmClientMaster_New
-    Public HolderMoveForm As WindowsApplication1.frmcdslholdermove
-    Public NomineeDetailsForm As WindowsApplication1.frmNomineeDetails
-    Public InwardForm As WindowsApplication1.frmInward
     Public SelectedIndex As Integer
     Public ServiceAddress As String
     Public IsServiceReady As Boolean
