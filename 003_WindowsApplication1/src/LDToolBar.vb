@@ -80,4 +80,21 @@ Partial Public Class LDToolBar
             End If
         Next
     End Sub
+    ' Joined from LDToolBar.Designer.vb (FormHandlers), the other version: the action audit hears the form's
+    ' closing and the toolbar's clicks, and keeps the bar manager under the menu item that opened the form.
+    Private Sub AddBarOperationHandler(ByVal Frm As DevExpress.XtraEditors.XtraForm, ByVal BarManager As DevExpress.XtraBars.BarManager)
+        AddHandler Frm.FormClosing, AddressOf ActionAudit.Instance.frm_FormClosing
+        AddHandler BarManager.ItemClick, AddressOf ActionAudit.Instance.BarMgrOperation_ItemClick
+        Dim MenuParentFrm As Object = Nothing
+        If TypeOf BarManager.Form Is UCMenuBar Then
+            MenuParentFrm = TryCast(BarManager.Form, UCMenuBar).mnuParentFrm
+        ElseIf TypeOf BarManager.Form Is IMenuDetails Then
+            MenuParentFrm = TryCast(BarManager.Form, IMenuDetails).Menu
+        End If
+        If MenuParentFrm IsNot Nothing Then
+            If Not ActionAudit.Instance.BarManagerList.Contains(MenuParentFrm) Then
+                ActionAudit.Instance.BarManagerList.Add(MenuParentFrm, BarManager)
+            End If
+        End If
+    End Sub
 End Class

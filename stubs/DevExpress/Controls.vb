@@ -107,6 +107,7 @@ Namespace DevExpress.XtraEditors
                 MyBase.Image = value
             End Set
         End Property
+        Public Property LineStyle As Drawing2D.DashStyle
     End Class
 
     ''' <summary>A panel; BorderStyle is the editors' border kind.</summary>

@@ -254,6 +254,12 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property FormatType As FormatType
         Public Property FormatString As String
         Public Property Alignment As HorzAlignment
+        Public Sub New(fieldName As String, caption As String, width As Integer, formatType As FormatType, formatString As String, visible As Boolean, alignment As HorzAlignment, sortOrder As Global.DevExpress.Data.ColumnSortOrder, allowSort As DefaultBoolean)
+            Me.New(fieldName, caption, width, formatType, formatString, visible, alignment)
+            Me.SortOrder = sortOrder : Me.AllowSort = allowSort
+        End Sub
+        Public Property SortOrder As Global.DevExpress.Data.ColumnSortOrder
+        Public Property AllowSort As DefaultBoolean
     End Class
 
     Public Class LookUpColumnInfoCollection

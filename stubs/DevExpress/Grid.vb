@@ -190,6 +190,14 @@ Namespace DevExpress.XtraGrid
             _mainView?.ShowPrintPreview()
         End Sub
 
+        ' Raised for each key pressed in the grid's view (its DataGridView).
+        Public Event ProcessGridKey As KeyEventHandler
+
+        Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
+            MyBase.OnControlAdded(e)
+            AddHandler e.Control.KeyDown, Sub(s, k) RaiseEvent ProcessGridKey(Me, k)
+        End Sub
+
     End Class
 End Namespace
 

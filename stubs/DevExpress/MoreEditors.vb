@@ -173,6 +173,11 @@ Namespace DevExpress.XtraEditors
             Dim target = Convert.ToString(e.EditValue)
             If target <> "" Then Process.Start(target)
         End Sub
+
+        ''' <summary>Opens the editor's own link, as a click on it does.</summary>
+        Public Sub ShowBrowser()
+            ShowLink()
+        End Sub
     End Class
 
     ''' <summary>A one-line editor whose popup is a multi-line text box.</summary>

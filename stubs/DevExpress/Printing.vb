@@ -34,6 +34,9 @@ Namespace DevExpress.Drawing
         Public Shared Widening Operator CType(f As DXFont) As Font
             Return If(f Is Nothing, Nothing, New Font(f.Name, f.Size, f.Style))
         End Operator
+        Public Sub New(name As String, size As Single, style As DXFontStyle, unit As DXGraphicsUnit, additionalProperties As DXFontAdditionalProperty())
+            Me.New(name, size, style)
+        End Sub
     End Class
 
     <Flags>
@@ -315,4 +318,11 @@ Namespace DevExpress.XtraPrinting.Drawing
         End Sub
     End Class
 
+End Namespace
+
+Namespace DevExpress.Drawing.Printing
+    Public Enum DXPaperKind
+        A4 = 9
+        Tabloid = 3
+    End Enum
 End Namespace

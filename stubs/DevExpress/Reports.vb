@@ -498,6 +498,7 @@ Namespace DevExpress.XtraReports.UI
 
     Public Class PageFooterBand
         Inherits Band
+        Public Property Expanded As Boolean = True
     End Class
 
     Public Class GroupField

@@ -1,7 +1,8 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
-' project's SQL needs: ":name" binds, sequence.NEXTVAL/CURRVAL, SYSDATE, ROWNUM, and the names of
-' packaged procedures. String literals, quoted names and comments are left as they are.
+' project's SQL needs: ":name" binds, sequence.NEXTVAL/CURRVAL, SYSDATE, ROWNUM, database links
+' (table@link names a table of this database) and the names of packaged procedures. String
+' literals, quoted names and comments are left as they are.
 Imports System.Text
 Imports System.Text.RegularExpressions
 
@@ -13,7 +14,8 @@ Namespace Oracle.ManagedDataAccess.Client
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.NEXTVAL\b", RegexOptions.IgnoreCase), "nextval('$1')"),
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.CURRVAL\b", RegexOptions.IgnoreCase), "currval('$1')"),
             (New Regex("(?<![\w.])SYSDATE\b(?!\s*\()", RegexOptions.IgnoreCase), "oracle.sysdate()"),
-            (New Regex("(?<![\w.])ROWNUM\s*>\s*0\b", RegexOptions.IgnoreCase), "1 = 1")}
+            (New Regex("(?<![\w.])ROWNUM\s*>\s*0\b", RegexOptions.IgnoreCase), "1 = 1"),
+            (New Regex("(?<=[\w$#])@[A-Za-z_][\w$#]*"), "")}
         Private ReadOnly RownumLimit As New Regex("(?<![\w.])ROWNUM\s*(<=|<|=)\s*(\d+)", RegexOptions.IgnoreCase)
         Private ReadOnly Rownum As New Regex("(?<![\w.])ROWNUM\b", RegexOptions.IgnoreCase)
 
