@@ -175,7 +175,8 @@ Namespace DevExpress.XtraEditors
             Dim target = Convert.ToString(e.EditValue)
             If target <> "" Then Process.Start(target)
         End Sub
-        ''' <summary>Opens the editor's link as a click does (OpenLink first).</summary>
+
+        ''' <summary>Opens the editor's own link, as a click on it does.</summary>
         Public Sub ShowBrowser()
             ShowLink()
         End Sub
