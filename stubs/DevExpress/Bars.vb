@@ -709,8 +709,13 @@ Namespace DevExpress.XtraBars
             End Set
         End Property
 
+        ''' <summary>Links the item on the bar; the item joins its manager's items (which raise ItemClick) and, once
+        ''' the bar is on its form, its strip.</summary>
         Public Function AddItem(item As BarItem) As BarItemLink
-            Return ItemLinks.Add(item)
+            If Manager IsNot Nothing AndAlso Not Manager.Items.Contains(item) Then Manager.Items.Add(item)
+            Dim link = ItemLinks.Add(item)
+            If Strip IsNot Nothing Then BarManager.AddLink(Strip.Items, link, TypeOf Strip Is MenuStrip)
+            Return link
         End Function
 
         ''' <summary>Takes a link off the bar (and its strip item off the strip).</summary>
@@ -726,6 +731,11 @@ Namespace DevExpress.XtraBars
 
     Public Class BarsCollection
         Inherits Global.DevExpress.Utils.ItemList(Of Bar)
+        Friend Owner As BarManager
+        Protected Overrides Sub InsertItem(index As Integer, bar As Bar)
+            MyBase.InsertItem(index, bar)
+            bar.Manager = Owner
+        End Sub
         Default Public Overloads ReadOnly Property Item(name As String) As Bar
             Get
                 Return Me.FirstOrDefault(Function(b) b.BarName = name)
@@ -811,6 +821,7 @@ Namespace DevExpress.XtraBars
 
         Public Sub New()
             Items.Owner = Me
+            Bars.Owner = Me
         End Sub
 
         Public Sub New(container As IContainer)
