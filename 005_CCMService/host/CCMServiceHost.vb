@@ -77,7 +77,7 @@ Public Module CCMServiceHost
 
     ''' <summary>
     ''' Gives every service call an HttpContext, as IIS's ASP.NET compatibility mode did: DataService reads
-    ''' HttpContext.Current.Application.
+    ''' HttpContext.Current.Application; and disposes the call's DataService when the call ends.
     ''' </summary>
     Private Class AspNetCallContext
         Implements IEndpointBehavior, ICallContextInitializer
@@ -89,10 +89,12 @@ Public Module CCMServiceHost
         End Sub
         Public Function BeforeInvoke(instanceContext As InstanceContext, channel As IClientChannel, message As Message) As Object Implements ICallContextInitializer.BeforeInvoke
             HttpContext.Current = New HttpContext(New HttpRequest("", message.Headers.To.ToString(), ""), New HttpResponse(TextWriter.Null))
-            Return Nothing
+            Return instanceContext
         End Function
+        ''' <summary>Ends the call's DataService as WCF under IIS does (Mono's WCF never disposes a per-call instance).</summary>
         Public Sub AfterInvoke(correlationState As Object) Implements ICallContextInitializer.AfterInvoke
             HttpContext.Current = Nothing
+            CType(CType(correlationState, InstanceContext).GetServiceInstance(), IDisposable).Dispose()
         End Sub
         Public Sub AddBindingParameters(endpoint As ServiceEndpoint, bindingParameters As BindingParameterCollection) Implements IEndpointBehavior.AddBindingParameters
         End Sub

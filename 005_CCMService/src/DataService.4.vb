@@ -290,6 +290,7 @@ Partial Public Class DataService
         Dim conn As New OracleConnection
         conn = New OracleConnection(ConString1)
         conn.Open()
+        conn.Close()
         Return True
     End Function
 

@@ -21,7 +21,7 @@ Imports Oracle.ManagedDataAccess.Client
 Imports CCMService.DAL.CCMDataTransfers
 
 Partial Public Class DataService
-    Implements IDataService
+    Implements IDataService, IDisposable
 
     Public gcconnection As New CCMConnection()
     Public loccmclsconn As New clsconnection()
@@ -301,11 +301,20 @@ Partial Public Class DataService
         Dim l_db_server As String = ""
         l_db_server = pcconnectionstring
         pOracleconnection.ConnectionString = l_db_server
+        moCallConnections.Add(pOracleconnection)
         If pOracleconnection.State = ConnectionState.Closed Then
             pOracleconnection.Open()
         End If
 
     End Function
+
+    ''' <summary>The connections open_connection opened for this call: the callers drop them, Dispose closes them.</summary>
+    Private ReadOnly moCallConnections As New List(Of Oracle.ManagedDataAccess.Client.OracleConnection)
+
+    ''' <summary>The end of the call (one DataService per call): closes the connections the call opened.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        moCallConnections.ForEach(Sub(loConnection) loConnection.Dispose())
+    End Sub
 
     Public Function GetDirectDataTable(pSql As String, username As String, password As String, datastring As String, ByRef pcErrorMsg As String, pConnString As String) As ZipFileDetail Implements IDataService.GetDirectDataTable
 

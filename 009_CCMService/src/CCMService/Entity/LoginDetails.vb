@@ -51,6 +51,7 @@ Public Class LoginDetails
     End Property
 
     Private Sub ResetConnection()
+        If AppPaths.Connection IsNot Nothing Then AppPaths.Connection.Dispose()
         AppPaths.Connection = New CCMConnection
     End Sub
 
@@ -64,7 +65,7 @@ Public Class LoginDetails
         ' The caller's DataString is always overwritten from the "DataString" app setting before
         ' connecting, so the value passed in is ignored.
         poLogin.DataString = GetAppSetting("DataString")
-        ' This replaces the shared AppPaths.Connection before connecting. Every later call through
+        ' This closes and replaces the shared AppPaths.Connection before connecting. Every later call through
         ' LoginConnection, CCMDisConnect or XMLOperation uses this new connection, even if the
         ' login fails.
         ResetConnection()

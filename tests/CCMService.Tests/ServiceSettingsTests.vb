@@ -1,0 +1,35 @@
+Imports CCMService
+Imports Xunit
+
+' Every test class here starts the host on the same port, so the classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>The service's database sessions and the operations that read the host's settings (appSettings.config).</summary>
+Public Class ServiceSettingsTests
+    Implements IClassFixture(Of RunningHost)
+    Private ReadOnly moHost As RunningHost
+    ''' <summary>The connection string the client hands to each call (ModBranchDataCall.BranchConnString).</summary>
+    Private Const BranchConnString As String = "User Id=CCMADMIN;Password=Ccm12345;Data Source=CCM;Pooling=FALSE;"
+
+    Public Sub New(poHost As RunningHost)
+        moHost = poHost
+    End Sub
+
+    Private Shared Function Sessions(poService As IDataService) As Integer
+        Return CInt(poService.ExecuteScalar("SELECT count(*) FROM pg_stat_activity WHERE datname = current_database()", BranchConnString))
+    End Function
+
+    <Fact>
+    Public Sub TwoHundredLoginsLeaveTheSessionCountWhereItStarted()
+        Dim loService As IDataService = moHost.Channel("CCMADMIN", "Ccm12345")
+        Dim lcMessage As String = ""
+        Assert.True(loService.CCMLogin(lcMessage), lcMessage)
+        Dim lnStart As Integer = Sessions(loService)
+        For i As Integer = 1 To 200
+            Assert.True(loService.CCMLogin(lcMessage), lcMessage)
+            Assert.Equal("1", loService.ExecuteScalar("SELECT 1", BranchConnString))
+            Assert.Equal("True", loService.OpenConnection(BranchConnString))
+        Next
+        Assert.Equal(lnStart, Sessions(loService))
+    End Sub
+End Class
