@@ -37,7 +37,7 @@ Partial Public Class DataService
 
             gc_dbserverip = Decrypt(ls_dbserverip)
             gc_dbusername = Decrypt(ls_dbusername)
-            gc_dbpassword = ls_dbpassword
+            gc_dbpassword = Decrypt(ls_dbpassword)
 
             Dim cn360 As New Oracle.ManagedDataAccess.Client.OracleConnection
             gc_dbconnectstring = "Data Source=" & gc_dbserverip & ";user id=" & gc_dbusername & ";password=" & gc_dbpassword & ";enlist=true;min pool size=2;max pool size=50;"

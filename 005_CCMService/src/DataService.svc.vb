@@ -117,7 +117,9 @@ Partial Public Class DataService
     Private cDefaultText As String = "TEXT_PLACEHOLDER"
     Private cSetting29 As String = ""
     Public RandomNum As String = "RANDOM_NUM_PLACEHOLDER"
-    Private cKey As String = "UExBQ0VIT0xERVI="
+    ' The key text of Encrypt and Decrypt: the client's CryptingEngine key, so that what the client encrypts
+    ' (GetIPAddress, KSTOTPAuth) and the settings encrypted as CommonCryptoEngine does read back here.
+    Private cKey As String = "S0FUV2WHKNSMDX4XGFYS"
     Private cSessionKey As String
     Private cIV As String = Encoding.UTF8.GetString(Convert.FromBase64String(cKey)).Trim()
     Public gcSFTPPortCVLKRA As String = ""
@@ -250,7 +252,7 @@ Partial Public Class DataService
         Dim original As New DataService()
 
         Dim sha As New SHA256CryptoServiceProvider()
-        keyArray = sha.ComputeHash(UTF8Encoding.UTF8.GetBytes(original.cKey))
+        keyArray = sha.ComputeHash(UTF8Encoding.UTF8.GetBytes(original.cIV))
         sha.Clear()
 
         Dim aesObject As Aes = Aes.Create()
@@ -311,9 +313,10 @@ Partial Public Class DataService
     ''' <summary>The connections open_connection opened for this call: the callers drop them, Dispose closes them.</summary>
     Private ReadOnly moCallConnections As New List(Of Oracle.ManagedDataAccess.Client.OracleConnection)
 
-    ''' <summary>The end of the call (one DataService per call): closes the connections the call opened.</summary>
+    ''' <summary>The end of the call (one DataService per call): closes the connections the call opened, its own included.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         moCallConnections.ForEach(Sub(loConnection) loConnection.Dispose())
+        gcconnection.Dispose()
     End Sub
 
     Public Function GetDirectDataTable(pSql As String, username As String, password As String, datastring As String, ByRef pcErrorMsg As String, pConnString As String) As ZipFileDetail Implements IDataService.GetDirectDataTable
