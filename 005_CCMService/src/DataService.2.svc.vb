@@ -138,6 +138,7 @@ Partial Public Class DataService
                 mailMsg.IsBodyHtml = True
 
                 Dim smtp = New System.Net.Mail.SmtpClient()
+                SiteMailDelivery(smtp)
                 smtp.Credentials = New System.Net.NetworkCredential(strsmtpUser, strsmtpPassWord)
                 smtp.Host = strsmtpSever
                 smtp.Port = strsmtpPort

@@ -35,7 +35,7 @@ Partial Public Class DataService
             Dim lcsmsurl As String = ""
 
             WriteLog(LogCategory.BLL, "logging in to dbase")
-            lcconnection = gcconnection.LD_Connect(lcdboa, lcusername, lcpassword)
+            lcconnection = gcconnection.LD_Connect(lcusername, lcpassword, lcdboa)
 
             ' An empty client number is replaced by "9999". That value is used both for the mobile
             ' lookup and as CLIENT_NO in SMSINFO.

@@ -34,9 +34,9 @@ Partial Public Class DataService
 
         gcpassword = Decrypt(lcpassword)
         gcusername = Decrypt(lcuser)
-        gchost = lcservice
+        gchost = Decrypt(lcservice)
 
-        datatable = gcconnection.LD_DirectDataTable(p_sql, gcpassword, gcusername, gchost)
+        datatable = gcconnection.LD_DirectDataTable(p_sql, gcusername, gcpassword, gchost)
 
         Return datatable
 

@@ -256,7 +256,7 @@ Partial Public Class DataService
                     Else
                         gcMailServer.Credentials = New NetworkCredential(lcmailacc, lcmailpwd)
                     End If
-                    gcMailServer.DeliveryMethod = SmtpDeliveryMethod.Network
+                    SiteMailDelivery(gcMailServer)
                     gcMailServer.Host = gcSMTPServer
                     gcMailServer.Port = gcsmtpport
                     gcMailServer.EnableSsl = lcisenablessl
@@ -322,6 +322,16 @@ Partial Public Class DataService
             Return False
         End Try
     End Function
+
+    ''' <summary>
+    ''' The site's mail delivery (Web.config's mailSettings: the pickup folder) on a new SmtpClient, as .NET's SmtpClient
+    ''' takes it from the configuration and Mono's does not.
+    ''' </summary>
+    Private Shared Sub SiteMailDelivery(poClient As SmtpClient)
+        Dim loSettings As Configuration.SmtpSection = CType(System.Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), Configuration.SmtpSection)
+        poClient.DeliveryMethod = loSettings.DeliveryMethod
+        poClient.PickupDirectoryLocation = loSettings.SpecifiedPickupDirectory.PickupDirectoryLocation
+    End Sub
 
 #End Region
 
