@@ -77,23 +77,29 @@ Public Module CCMServiceHost
 
     ''' <summary>
     ''' Gives every service call an HttpContext, as IIS's ASP.NET compatibility mode did: DataService reads
-    ''' HttpContext.Current.Application; and disposes the call's DataService when the call ends.
+    ''' HttpContext.Current.Application; and disposes the call's DataService when its reply (or fault) goes out, as WCF
+    ''' under IIS does (Mono's WCF never disposes a per-call instance).
     ''' </summary>
     Private Class AspNetCallContext
-        Implements IEndpointBehavior, ICallContextInitializer
+        Implements IEndpointBehavior, ICallContextInitializer, IDispatchMessageInspector
 
         Public Sub ApplyDispatchBehavior(endpoint As ServiceEndpoint, endpointDispatcher As EndpointDispatcher) Implements IEndpointBehavior.ApplyDispatchBehavior
             For Each loOperation As DispatchOperation In endpointDispatcher.DispatchRuntime.Operations
                 loOperation.CallContextInitializers.Add(Me)
             Next
+            endpointDispatcher.DispatchRuntime.MessageInspectors.Add(Me)
         End Sub
         Public Function BeforeInvoke(instanceContext As InstanceContext, channel As IClientChannel, message As Message) As Object Implements ICallContextInitializer.BeforeInvoke
             HttpContext.Current = New HttpContext(New HttpRequest("", message.Headers.To.ToString(), ""), New HttpResponse(TextWriter.Null))
-            Return instanceContext
+            Return Nothing
         End Function
-        ''' <summary>Ends the call's DataService as WCF under IIS does (Mono's WCF never disposes a per-call instance).</summary>
         Public Sub AfterInvoke(correlationState As Object) Implements ICallContextInitializer.AfterInvoke
             HttpContext.Current = Nothing
+        End Sub
+        Public Function AfterReceiveRequest(ByRef request As Message, channel As IClientChannel, instanceContext As InstanceContext) As Object Implements IDispatchMessageInspector.AfterReceiveRequest
+            Return instanceContext
+        End Function
+        Public Sub BeforeSendReply(ByRef reply As Message, correlationState As Object) Implements IDispatchMessageInspector.BeforeSendReply
             CType(CType(correlationState, InstanceContext).GetServiceInstance(), IDisposable).Dispose()
         End Sub
         Public Sub AddBindingParameters(endpoint As ServiceEndpoint, bindingParameters As BindingParameterCollection) Implements IEndpointBehavior.AddBindingParameters

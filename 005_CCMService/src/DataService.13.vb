@@ -50,6 +50,7 @@ Partial Public Class DataService
 
             gcconn = New OracleConnection(GC_ConnectionString)
             gcconn.Open()
+            moCallConnections.Add(gcconn)
 
             Dim query As String = ""
             Dim errormsg As String = ""

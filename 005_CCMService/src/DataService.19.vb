@@ -43,6 +43,7 @@ Partial Public Class DataService
             gc_dbconnectstring = "Data Source=" & gc_dbserverip & ";user id=" & gc_dbusername & ";password=" & gc_dbpassword & ";enlist=true;min pool size=2;max pool size=50;"
             cn360 = New Oracle.ManagedDataAccess.Client.OracleConnection(gc_dbconnectstring)
             cn360.Open()
+            moCallConnections.Add(cn360)
 
             Dim psql As String = ""
             Dim ldt_360login As New DataTable

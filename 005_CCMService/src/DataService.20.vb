@@ -49,6 +49,7 @@ Partial Public Class DataService
         Constr = "User Id=" & introraclePassword & ";Password=" & introracleUserid & ";Data Source=" & introracleServer & ";"
         con = New OracleConnection(Constr)
         con.Open()
+        moCallConnections.Add(con)
         Dim requestJsonData As String = ""
         Dim responseString As String = ""
         Dim destinationFolder As String = ""
@@ -148,6 +149,7 @@ Partial Public Class DataService
             Constr = "User Id=" & introraclePassword & ";Password=" & introracleUserid & ";Data Source=" & introracleServer & ";"
             con = New OracleConnection(Constr)
             con.Open()
+            moCallConnections.Add(con)
             Dim ds As New DataSet
             Dim qt As New DataTable
             Dim requestJsonData As String = ""

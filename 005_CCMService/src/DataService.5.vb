@@ -239,6 +239,7 @@ lekraupdateFlag As String, CallFromEXE As Boolean, ckycoption As String) As Stri
             gcOraconString = "Password=" & gcpass & ";User ID=" & gcoracledatasource & ";Data Source=" & gcOraclePath & ";"
             gcOraconn_lsfcrm_live = New OracleConnection(gcOraconString)
             gcOraconn_lsfcrm_live.Open()
+            moCallConnections.Add(gcOraconn_lsfcrm_live)
 
             Dim queryString As String = String.Empty ' The SELECT SQL query to execute
             queryString = "SELECT SFTP_HOST, SFTP_PORT, SFTP_USER_HA_DWN,"

@@ -310,7 +310,7 @@ Partial Public Class DataService
 
     End Function
 
-    ''' <summary>The connections open_connection opened for this call: the callers drop them, Dispose closes them.</summary>
+    ''' <summary>The connections this call opened (open_connection's, and those an operation opens itself): the callers drop them, Dispose closes them.</summary>
     Private ReadOnly moCallConnections As New List(Of Oracle.ManagedDataAccess.Client.OracleConnection)
 
     ''' <summary>The end of the call (one DataService per call): closes the connections the call opened, its own included.</summary>
