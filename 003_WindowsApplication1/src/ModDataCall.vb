@@ -76,7 +76,7 @@ Module ModDataCall
         If gLoginType = Generalmodule.LoginType.HO Then
             LD_ExecuteBlob = HO_LD_ExecuteBlob(p_SQL, parameterName, FileFullname)
         ElseIf gLoginType = Generalmodule.LoginType.Branch Then
-            LD_ExecuteBlob = Branch_LD_Execute(p_SQL)
+            LD_ExecuteBlob = Branch_LD_ExecuteBlob(p_SQL, parameterName, FileFullname)
         Else
             'NA
         End If

@@ -420,13 +420,14 @@ Partial Public Class DataService
 
     Public Function ExecuteQueryBlob(p_SQL As String, parameterName As String, fileName As String, pConnString As String) As Int32 Implements IDataService.ExecuteQueryBlob
         Try
-            Dim cpath As String = Utility.DownloadPath & fileName
-            CCMDeleteFile(cpath)
+            ' The file the client uploaded (Upload.aspx) under its name; it is removed once stored.
+            Dim cpath As String = Utility.DownloadPath & Path.GetFileName(fileName)
 
             Dim OraConnection As New Oracle.ManagedDataAccess.Client.OracleConnection
             Dim pFunction1 = open_connection(OraConnection, pConnString)
 
-            Return authClient.LoginRef.LoginConnection.LD_ExecuteQueryBlob(p_SQL, parameterName, cpath)
+            ExecuteQueryBlob = authClient.LoginRef.LoginConnection.LD_ExecuteQueryBlob(p_SQL, parameterName, cpath)
+            CCMDeleteFile(cpath)
         Catch ex As Exception
             ServiceError.CatchOperations(ex, authClient.RequestDetails)
             Return -1

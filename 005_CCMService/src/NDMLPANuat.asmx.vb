@@ -37,10 +37,13 @@ Public Class Upload
                 fileName = Path.GetFileName(CStr(file.FileName))
                 file.SaveAs(String.Format("{0}/{1}", Server.MapPath(CCMService.Common.Constaints.gstrCCMDownloadPath), fileName))
                 Common.Logger.WriteLog(Common.LogCategory.Service, "File:  " & fileName)
-                Using obj As New Entity.ZipFileOperation
+                ' A zip is unpacked (and removed) beside it; any other file the client uploads stays as sent.
+                If fileName.EndsWith(CCMService.Common.Constaints.zipExtension, StringComparison.OrdinalIgnoreCase) Then
+                    Using obj As New Entity.ZipFileOperation
 
-                    obj.ZiptoUnzip(fileName, Server.MapPath(CCMService.Common.Constaints.gstrCCMDownloadPath))
-                End Using
+                        obj.ZiptoUnzip(fileName, Server.MapPath(CCMService.Common.Constaints.gstrCCMDownloadPath))
+                    End Using
+                End If
 
                 listOFFiles = Server.MapPath(CCMService.Common.Constaints.gstrCCMDownloadPath)
                 CCMService.Common.Utility.UoloadFile(listOFFiles, encryptUsrName, fileName.Replace(CCMService.Common.Constaints.zipExtension, ""), encryptPasword, encryptmsgId, encryptreqFromAddress, bmportal, whitelisted, FileType)
