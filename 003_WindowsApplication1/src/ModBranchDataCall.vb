@@ -63,8 +63,9 @@ Module ModBranchDataCall
         Dim loDataSericeClient As DataProxy.DataServiceClient
         Try
             loLogindet = New LoginDetails()
-            loLogindet.UserId = pcUserID
-            loLogindet.Password = pcUserPwd
+            ' The service's DPConnect decrypts the user and password it receives, as for the login.
+            loLogindet.UserId = CommonCryptoEngine.Encrypt(pcUserID, "<ENCRYPTION_KEY>")
+            loLogindet.Password = CommonCryptoEngine.Encrypt(pcUserPwd, "<ENCRYPTION_KEY>")
             loLogindet.DataString = pcDataString
             loDataSericeClient = (New ServiceEndpoint).CreateServiceClient(loLogindet, Nothing)
             Return loDataSericeClient.TestDPConnect(pcErrorMessage)
