@@ -12,8 +12,7 @@ Partial Public Class DataService
 
     ' Module-level values the pieces set and read (DataService.13.vb: CDSL settings from GLOBALSETTINGS;
     ' DataService.7.svc.vb: depository and FTP settings of a batch; DataService.5.svc.vb: KRA settings;
-    ' DataService.6.vb: the account row it reads). "e" holds the names of that piece's settings and procedures;
-    ' no file of the repository gives it, so it stays Nothing.
+    ' DataService.6.vb: the account row it reads; "e" holds the names of its settings and procedures).
     Private CDSL_UPLOAD_PATH, GC_DATASOURCE, GC_PASSWORD, GC_USERID, GC_ConnectionString, GC_OPSTR, GC_KEY, GC_USERNAME, GC_ENCKEY,
         CDSL_PROXY_HOST, CDSL_PROXY_PORT, TokenURL, Uploadurl, transfercloseurl, Downloadurl, CDSL_CLIENT_IP, CDSL_CLIENT_LOGIN,
         CDSL_CLIENT_PWD, CDSL_CLIENT_PORT As String
@@ -26,7 +25,17 @@ Partial Public Class DataService
     Private g_REJECT_AUTHORISED_YN_CDSL, g_LDCAPPROVAL_CDSL As Boolean
     Private CalledFrom, gcEnvironment, gcKRAEnvironment, gcCVLKRAUserId, gcCVLKRAPassword, gcCVLKRAPosCode, gcCVLKRAMiCode,
         gcSFTPHost, gcSFTPPort, gcSFTPUserId, gcSFTPPassword As String
-    Private e As Object
+    Private ReadOnly e As New AutoProcessNames
+    ''' <summary>
+    ''' The names AutoProcessaccount reads through "e": its two account procedures (tcModify "ARACC" runs ARACC, any
+    ''' other HISARACC), the settings of its database login (user and password encrypted as Decrypt reads them, the
+    ''' data source as it is), the key name GetDataTable_Auto decrypts its SQL with, and the AR code it keeps (none here).
+    ''' </summary>
+    Private NotInheritable Class AutoProcessNames
+        Public ReadOnly msTED_Proc_Ccdc_ARACC As String = "ARACC", msTED_Proc_Ccdc_HISARACC As String = "HISARACC"
+        Public ReadOnly DBUserEncrypt As String = "DBUserEncrypt", DBPasswEncrypt As String = "DBPasswEncrypt", DBNameEncrypt As String = "DBNameEncrypt"
+        Public ReadOnly EncriptKey As String = "THS", lcChilkat As String = String.Empty
+    End Class
     ' Results of the DAL's procedures start with "OK" on success and "ER" on failure; a flag column holds "Y".
     Private Const _COMPARE_MATCH_S As String = "OK", _COMPARE_MATCH_F As String = "ER", _COMPARE_MATCH_YES As String = "Y"
     Private strModi, systemurl, systempassword, systemdatabase, strConnectionString, strAR_CODE, p_tddm01 As String
@@ -43,15 +52,28 @@ Partial Public Class DataService
         v_CURRENTRETAILPRICE As Object
 
     ''' <summary>
-    ''' Branch login check: the user's credentials are tried on the configured database ("DataString" setting)
-    ''' through a connection of its own. Returns "OK" and the message on success, otherwise the error message.
+    ''' Branch login check: the user's credentials (encrypted, as for CCMLogin) are tried on the given data source
+    ''' through a connection of its own. On success the user's branch comes back as the client's screens read it:
+    ''' the common branch the user may log in to (tblccmiesubbranch) and that branch's LD, CDSL and NSDL branch codes
+    ''' and LD firm (tblcommonbrmast). Returns "OK" and the message on success, otherwise the error message.
     ''' </summary>
     Public Function ZENSATRO_LoginDet(p_UserName As String, p_Password As String, p_Datastring As String, ByRef p_LDBranch As String, ByRef p_LDCdslBranch As String, ByRef p_ldNsdlBranch As String, ByRef p_FirmNumber As String, ByRef P_Error As String) As String Implements IDataService.ZENSATRO_LoginDet
-        Dim loLogin As New LoginDetails(p_UserName, p_Password) With {.DataString = ConfigurationManager.AppSettings("DataString")}
-        If loLogin.DPConnect(loLogin, P_Error) Then
-            Return "OK" & P_Error
-        End If
-        Return P_Error
+        Dim loLogin As New LoginDetails(p_UserName, p_Password) With {.DataString = p_Datastring}
+        If Not loLogin.DPConnect(loLogin, P_Error) Then Return P_Error
+        Using loConn As New CCMService.DAL.CCMConnection()
+            If Not loConn.LD_Connect(p_UserName, p_Password, p_Datastring) Then Return loConn.gcMessage
+            Using loCmd As New OracleCommand("SELECT b.cldbranchcode, b.ccdslbranchcode, b.cnsdlbranchcode, b.cldfirmcode FROM tblccmiesubbranch s, tblcommonbrmast b" &
+                                             " WHERE upper(trim(s.coperator)) = (SELECT upper(username) FROM user_users) AND s.callowdplogin = 'Y'" &
+                                             " AND upper(trim(b.ccommonbranchcode)) = upper(trim(s.cbranchcode))", loConn.gConnection),
+                  loReader As OracleDataReader = loCmd.ExecuteReader()
+                If loReader.Read() Then
+                    p_LDBranch = loReader(0).ToString().Trim() : p_LDCdslBranch = loReader(1).ToString().Trim()
+                    p_ldNsdlBranch = loReader(2).ToString().Trim() : p_FirmNumber = loReader(3).ToString().Trim()
+                End If
+            End Using
+            loConn.LD_Disconnect()
+        End Using
+        Return "OK" & P_Error
     End Function
 
     ''' <summary>
@@ -116,10 +138,10 @@ Partial Public Class DataService
 
     ''' <summary>
     ''' Runs the account procedure AutoProcessaccount chose (strModi) on its connection with the row's status and mode
-    ''' (DAL parameter list: "name|direction|type|value").
+    ''' (DAL parameter list: "name|direction|type|value", type 0 text); the procedure's answer comes back in p_result.
     ''' </summary>
     Private Function ProcessAR(pcStatus As String, pcModify As String) As Tuple(Of Boolean, String)
-        Dim lcResult As String = ExecuteProcedure_Async(strModi, New ArrayList From {"p_status|0|1|" & pcStatus, "p_modify|0|1|" & pcModify}, 0, strConnectionString, True)
+        Dim lcResult As String = ExecuteProcedure_Async(strModi, New ArrayList From {"p_result|1|0|", "p_status|0|0|" & pcStatus, "p_modify|0|0|" & pcModify}, 0, strConnectionString, True)
         Return Tuple.Create(Not String.IsNullOrEmpty(lcResult), lcResult)
     End Function
 
