@@ -265,6 +265,7 @@ Partial Public Class DataService
             Dim respStream = response.GetResponseStream
             Dim r_reader = New StreamReader(respStream, Encoding.UTF8)
             Dim lccontent As String = r_reader.ReadToEnd
+            response.Close()
             If lccontent.Contains("Success") Then
                 Return CommonConstants.Valid
             Else

@@ -184,7 +184,7 @@ Partial Public Class DataService
             webReq.Headers.Add("SOAPAction", "PROCESS")
             webReq.Headers.Add("Content-Date", currentDate)
             webReq.Headers.Add("Content-MD5", uniqueRequestId)
-            webReq.Headers.Add("Content-Type", "text/xml;charset=utf-8")
+            webReq.ContentType = "text/xml;charset=utf-8"
             webReq.ContentType = "application/json"
             webReq.ContentLength = bytes.Length
             Dim KRaAddedCert As Integer

@@ -11,7 +11,8 @@ Public Class Ekycmail
         subscriberno = Request("SUBSCRIBER_NO")
         Email = Request("EMAIL")
         Dim obj1 As DataService = New DataService()
-        obj1.SendEkycEmail(subscriberno, Email, Devicename, Status, subscribername)
+        ' SendEkycEmail(option, file name, to, cc, bcc): the subscriber's files and mail address.
+        obj1.SendEkycEmail("", subscriberno, Email, Devicename, Status)
 
     End Sub
 

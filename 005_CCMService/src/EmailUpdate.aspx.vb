@@ -26,7 +26,8 @@ Public Class EmailUpdate
 
             Dim dbConnect As String = String.Empty
 
-            dbConnect = CStr(dbConn.LD_Connect(DbID, DbName, DbPass))
+            ' LD_Connect(user, password, data source) decrypts the user and password itself.
+            dbConnect = CStr(dbConn.LD_Connect(configID, configPass, DbName))
 
             Dim obj As Integer = 0
             Try

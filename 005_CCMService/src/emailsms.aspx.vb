@@ -51,11 +51,13 @@ Public Class emailsms
             Dim obj As DataService = New DataService()
             If Mode = MODE_SMS_EMAIL Or Mode = MODE_SMS Then
                 Logger.WriteLog(LogCategory.Application, "SENDSMS_BANK")
-                Dim msg As String = obj.SendSMS(Mobileno, CommonMessage, Devicename, MessageType)
+                ' SendSMS(client number, message, user, phone number)
+                Dim msg As String = obj.SendSMS(Mobileno, CommonMessage, Devicename, Mobileno)
             End If
             If Mode = MODE_SMS_EMAIL Or Mode = MODE_EMAIL Then
                 Logger.WriteLog(LogCategory.Application, "SENDEMAIL_BANK")
-                Dim msg As Object = obj.SendEmail(Mobileno, Subject, CommonEmail, Devicename, Image, Email, Attachment, Orgermap, Receiptant, ProjectName)
+                ' SendEmail(client number, subject, body, user, mail address, mail type (its template), status, FTP attachment, request, transaction)
+                Dim msg As Object = obj.SendEmail(Mobileno, Subject, CommonEmail, Devicename, Email, MessageType, "", Attachment, "", "")
             End If
         Catch ex As Exception
             Logger.WriteLog(LogCategory.Application, "Service Error::" & ex.Message)
