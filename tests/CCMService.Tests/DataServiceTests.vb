@@ -34,11 +34,14 @@ Public Class RunningHost
         Next
     End Sub
 
-    ''' <summary>A channel from the contract that carries the login the way the client's proxy does (its user token).</summary>
-    Public Function Channel(pcUser As String, pcPassword As String) As IDataService
+    ''' <summary>
+    ''' A channel from the contract that carries the login the way the client's proxy does (its user token, with the data
+    ''' string the client gives), to this host or to the host at pcUrl.
+    ''' </summary>
+    Public Function Channel(pcUser As String, pcPassword As String, Optional pcDataString As String = "", Optional pcUrl As String = Url) As IDataService
         Dim loBinding As New BasicHttpBinding() With {.MaxReceivedMessageSize = Integer.MaxValue}
-        Dim loFactory As New ChannelFactory(Of IDataService)(loBinding, New EndpointAddress(Url))
-        Dim loLogin As New LoginDetails(CommonCryptoEngine.Encrypt(pcUser, "<ENCRYPTION_KEY>"), CommonCryptoEngine.Encrypt(pcPassword, "<ENCRYPTION_KEY>"))
+        Dim loFactory As New ChannelFactory(Of IDataService)(loBinding, New EndpointAddress(pcUrl))
+        Dim loLogin As New LoginDetails(CommonCryptoEngine.Encrypt(pcUser, "<ENCRYPTION_KEY>"), CommonCryptoEngine.Encrypt(pcPassword, "<ENCRYPTION_KEY>")) With {.DataString = pcDataString}
         loFactory.Endpoint.EndpointBehaviors.Add(New CustomEndpointBehavior(New UserToken("CCM", loLogin)))
         Return loFactory.CreateChannel()
     End Function
