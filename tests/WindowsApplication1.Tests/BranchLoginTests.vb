@@ -60,6 +60,9 @@ Public Class BranchLoginTests
                 Dim loMenu = loClient.ExecuteProcedureTemp("sp_getmenu", loParams, 1, loTemp, lcError, "Data Source=CCM;User Id=ccmadmin;Password=Ccm12345;")
                 Assert.Equal("OK", lcError)
                 Assert.True(loUnzip.ZipFileAsDataSet(loMenu).Tables("MENU").Rows.Count > 0)
+                ' The program's credential check (profile settings, depository logins), which on a Branch login asks the service's TestDPConnect.
+                Dim laCheck() As Object = {"CCMADMIN", "Ccm12345", "CCM", ""}
+                Assert.True(Program.GetType("WindowsApplication1.ModDataCall").GetMethod("DP_Connect", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, laCheck), laCheck(3))
             Finally
                 Global_("gLoginType").SetValue(Nothing, 0)
                 If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
