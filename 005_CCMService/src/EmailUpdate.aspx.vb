@@ -26,8 +26,8 @@ Public Class EmailUpdate
 
             Dim dbConnect As String = String.Empty
 
-            ' LD_Connect(user, password, data source) decrypts the user and password itself.
-            dbConnect = CStr(dbConn.LD_Connect(configID, configPass, DbName))
+            ' LD_Connect(user, password, data source) decrypts the user and password once more.
+            dbConnect = CStr(dbConn.LD_Connect(DbID, DbPass, DbName))
 
             Dim obj As Integer = 0
             Try
