@@ -54,6 +54,21 @@ Partial Public Class DataServiceTests
         End Sub
     End Class
 
+    ''' <summary>The first row of a query, read through the service as the client reads it (GetDataTable after its login).</summary>
+    Private Function FirstRow(pcSql As String) As DataRow
+        Dim loService As IDataService = moHost.Channel("CCMADMIN", "Ccm12345")
+        Dim lcMessage As String = ""
+        Assert.True(loService.CCMLogin(lcMessage), lcMessage)
+        Return Unzip(loService.GetDataTable(CommonCryptoEngine.EncryptSql(pcSql), lcMessage)).Tables(0).Rows(0)
+    End Function
+
+    ''' <summary>Calls one of the service's pages on the host.</summary>
+    Private Shared Function Page(pcPageAndQuery As String) As String
+        Using loWeb As New WebClient()
+            Return loWeb.DownloadString("http://127.0.0.1:8733/" & pcPageAndQuery)
+        End Using
+    End Function
+
     <Fact>
     Public Sub BranchLoginCheckGivesTheUsersBranchesAndFirm()
         Dim loService As IDataService = moHost.Channel("CCMADMIN", "Ccm12345")
@@ -96,9 +111,7 @@ Partial Public Class DataServiceTests
             loClient.UploadFile("http://127.0.0.1:8733/Upload.aspx", lcFile)
         End Using
         Assert.Equal(1, loService.ExecuteQueryBlob("INSERT INTO tblwatermark (cfontname, plogofile) VALUES ('BLOBTEST', :BlobParameter)", "BlobParameter", lcFile, BranchConnString))
-        Dim lcError As String = ""
-        Dim loTable As DataTable = Unzip(loService.GetDataTable(CommonCryptoEngine.EncryptSql("SELECT plogofile FROM tblwatermark WHERE cfontname = 'BLOBTEST'¬1"), lcError)).Tables(0)
-        Assert.Equal(laBlob, CType(loTable.Rows(0)(0), Byte()))
+        Assert.Equal(laBlob, CType(FirstRow("SELECT plogofile FROM tblwatermark WHERE cfontname = 'BLOBTEST'")(0), Byte()))
     End Sub
 
     <Fact>
@@ -107,6 +120,35 @@ Partial Public Class DataServiceTests
         Dim lcMessage As String = ""
         Assert.True(moHost.Channel("CCMADMIN", "Ccm12345", "CCM").TestDPConnect(lcMessage), lcMessage)
         Assert.False(moHost.Channel("CCMADMIN", "wrong", "CCM").TestDPConnect(lcMessage))
+    End Sub
+
+    <Fact>
+    Public Sub SmsPageSendsToTheGatewayOfItsSetting()
+        ' The gateway is the SMS row of gxref (http://127.0.0.1:8734/sms?, plan 1); it answers as a gateway that sent.
+        Using loGateway As New OutsideHost("http://127.0.0.1:8734/", "Sent successfully")
+            Page("emailsms.aspx?MODE=SMS&MOBILENO=9876543210&MESSAGE=Hello&DEVICE_NAME=SMSTEST")
+            Dim lcRequest As String = ""
+            Assert.True(loGateway.Requests.TryDequeue(lcRequest))
+            Assert.StartsWith("GET /sms?", lcRequest)
+            Assert.Contains("&9876543210&", lcRequest)
+        End Using
+        Assert.Equal("SMS sent successfully", FirstRow("SELECT smsstatus FROM smsinfo WHERE phonenumber = '9876543210' AND cre_user = 'SMSTEST'")(0).ToString())
+    End Sub
+
+    <Fact>
+    Public Sub MailPageWritesItsMailToThePickupFolder()
+        ' The mail type picks the body (cfiles24_ccm_com_generic_mailbody); the site's mail settings name the pickup folder.
+        Dim lcSubject As String = "Statement" & Guid.NewGuid().ToString("N")
+        Page("emailsms.aspx?MODE=EMAIL&MOBILENO=1&SUBJECT=" & lcSubject & "&MESSAGE=Hello&EMAIL=customer@localhost&MESSAGE_TYPE=GENERAL&DEVICE_NAME=MAILTEST")
+        Dim lcMail As String = Directory.GetFiles("/tmp/ccm/mail", "*.eml").Select(Function(f) File.ReadAllText(f)).Single(Function(m) m.Contains(lcSubject))
+        Assert.Contains("To: customer@localhost", lcMail)
+        Assert.Contains("Dear customer", lcMail)
+    End Sub
+
+    <Fact>
+    Public Sub EmailUpdatePageTakesTheSubscribersNewAddress()
+        Assert.Contains("Update Sucessfully", Page("EmailUpdate.aspx?SubscriberNo=1&Email=customer@localhost"))
+        Assert.Equal("customer@localhost", FirstRow("SELECT free_text7 FROM subscribers WHERE subscriber_no = '1'")(0).ToString())
     End Sub
 
     <Fact>
