@@ -47,7 +47,7 @@ Public Class RunningHost
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not moHost.HasExited Then moHost.Kill()
+        If Not moHost.HasExited Then moHost.Kill() : moHost.WaitForExit()
     End Sub
 End Class
 
