@@ -1,6 +1,5 @@
 Option Compare Text
 Imports DevExpress.XtraEditors
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmLdBeneficiaryMaster
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails

@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Imports CCMDB.DataProvider
 Imports CCMService.Common
 Imports CCMService.Authentication
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmLDDebarredEntityMaster
     Inherits DevExpress.XtraEditors.XtraForm
 

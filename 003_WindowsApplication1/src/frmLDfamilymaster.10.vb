@@ -48,19 +48,19 @@ Partial Public Class frmLDfamilymaster
 
 #Region "Custom Events and dlgates"
     ''Defining new instance interface for events
-    Public Event frmAdd As frmAddEventHandler
+    Private Event frmAdd As frmAddEventHandler
     ''' <summary>
     ''' RaiseEvent does nothing when no handler is attached, so these events can be raised before
     ''' any subscriber exists without a null check.
     ''' </summary>
-    Public Event frmEdit As frmEditEventHandler
-    Public Event frmDelete As frmDeleteEventHandler
-    Public Event frmBrowse As frmBrowseEventHandler
-    Public Event frmFind As frmFindEventHandler
-    Public Event frmRefresh As frmRefreshEventHandler
-    Public Event frmSave As frmSaveEventHandler
-    Public Event frmExcel As frmExcelEventHandler
-    Public Event frmExit As frmExitEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmFind As frmFindEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmExcel As frmExcelEventHandler
+    Private Event frmExit As frmExitEventHandler
 #End Region
 
 End Class

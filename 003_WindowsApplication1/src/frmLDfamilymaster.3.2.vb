@@ -257,23 +257,23 @@ Partial Public Class frmLDfamilymaster
 
         Try
             If e.Item.Name = "Add" Then
-                RaiseEvent frmAddEvent()
+                RaiseEvent frmAdd()
             ElseIf e.Item.Name = "Edit" Then
-                RaiseEvent frmEditEvent()
+                RaiseEvent frmEdit()
             ElseIf e.Item.Name = "Save" Then
-                RaiseEvent frmSaveEvent()
+                RaiseEvent frmSave()
             ElseIf e.Item.Name = "Refresh" Then
-                RaiseEvent frmRefreshEvent()
+                RaiseEvent frmRefresh()
             ElseIf e.Item.Name = "Delete" Then
-                RaiseEvent frmDeleteEvent()
+                RaiseEvent frmDelete()
             ElseIf e.Item.Name = "Excel" Then
-                RaiseEvent frmExcelEvent()
+                RaiseEvent frmExcel()
             ElseIf e.Item.Name = "Browse" Then
-                RaiseEvent frmBrowseEvent()
+                RaiseEvent frmBrowse()
             ElseIf e.Item.Name = "Find" Then
-                RaiseEvent frmFindEvent()
+                RaiseEvent frmFind()
             ElseIf e.Item.Name = "Exit" Then
-                RaiseEvent frmExitEvent()
+                RaiseEvent frmExit()
             End If
 
         Catch ex As Exception

@@ -26,13 +26,6 @@ Partial Public Class frmMenu
         mnuOptWriterBrok.Enabled = False
     End Sub
 
-    Private Sub mnuldfamily_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldfamily.ItemClick
-        MainformDisplay()
-        frmLDfamilymaster.MdiParent = Me
-        frmLDfamilymaster.Show()
-        mnuldfamily.Enabled = False
-    End Sub
-
     Private Sub mnucytevoaudit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucytevoaudit.ItemClick
         frmAuditBrokerage.MdiParent = Me
         frmAuditBrokerage.Show()

@@ -20,4 +20,11 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuldfamily_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldfamily.ItemClick
+        MainformDisplay()
+        frmLDfamilymaster.MdiParent = Me
+        frmLDfamilymaster.Show()
+        mnuldfamily.Enabled = False
+    End Sub
+
 End Class

@@ -392,22 +392,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnuLDCourier_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDCourier.ItemClick
-        Dim lcmenuname As String = "LdCourier"
-        Dim lcformName As String = "LD Courier"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            ' Courier, Introducer and Analyst share FrmLDCourOrIntroOrAnalystMaster. The purpose
-            ' is passed to the constructor and also used as the FormName match, so each purpose
-            ' gets its own window.
-            CheckFormOpen(GetType(FrmLDCourOrIntroOrAnalystMaster), mnuLDCourier, "FormName", FrmLDCourOrIntroOrAnalystMaster.FormPurpose.Courier, New Object() {FrmLDCourOrIntroOrAnalystMaster.FormPurpose.Courier})
-        End If
-    End Sub
-
     Private Sub mnuLDAutomateEmail_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDAutomateEmail.ItemClick
         Dim lcmenuname As String = "LdAutomateemail"
         Dim lcformName As String = "LD Automate Email"
@@ -446,32 +430,6 @@ Partial Public Class frmMenu
         frmLDRelationshipMaster.MdiParent = Me
         frmLDRelationshipMaster.Show()
         mnuldrelation.Enabled = False
-    End Sub
-
-    Private Sub mnuLDIntroducer_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDIntroducer.ItemClick
-        Dim lcmenuname As String = "LdIntroducer"
-        Dim lcformName As String = "LD Introducer Creation"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            CheckFormOpen(GetType(FrmLDCourOrIntroOrAnalystMaster), mnuLDIntroducer, "FormName", FrmLDCourOrIntroOrAnalystMaster.FormPurpose.Introducer, New Object() {FrmLDCourOrIntroOrAnalystMaster.FormPurpose.Introducer})
-        End If
-    End Sub
-
-    Private Sub mnuLdAnalystMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdAnalystMast.ItemClick
-        Dim lcmenuname As String = "LdAnalyst"
-        Dim lcformName As String = "LD Analyst Creation"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            CheckFormOpen(GetType(FrmLDCourOrIntroOrAnalystMaster), mnuLdAnalystMast, "FormName", FrmLDCourOrIntroOrAnalystMaster.FormPurpose.Analyst, New Object() {FrmLDCourOrIntroOrAnalystMaster.FormPurpose.Analyst})
-        End If
     End Sub
 
 End Class

@@ -43,29 +43,6 @@ Partial Public Class frmMenu
         frm.Show()
     End Sub
 
-    Private Sub mnuldDepositoryMast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldDepositoryMast.ItemClick
-        Call MainformDisplay()
-        ' This uses the default form instance, so repeated clicks reach the same window. Disabling
-        ' the menu item stops the click from being repeated while the window is open.
-        frmLDDepositoryMaster.MdiParent = Me
-        frmLDDepositoryMaster.Show()
-        mnuldDepositoryMast.Enabled = False
-    End Sub
-
-    Private Sub mnuldDebarredEntityMast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldDebarredEntityMast.ItemClick
-        Call MainformDisplay()
-        frmLDDebarredEntityMaster.MdiParent = Me
-        frmLDDebarredEntityMaster.Show()
-        mnuldDebarredEntityMast.Enabled = False
-    End Sub
-
-    Private Sub mnuldBenefiaryMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBenefiaryMaster.ItemClick
-        Call MainformDisplay()
-        FrmLdBeneficiaryMaster.MdiParent = Me
-        FrmLdBeneficiaryMaster.Show()
-        mnuldBenefiaryMaster.Enabled = False
-    End Sub
-
     Private Sub ClientInfoforacchange_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ClientInfoforacchange.ItemClick
         pCalledFromQuickSearch = False
         ' These globals are set before FrmClientMaster_New is shown. The related menu entries are

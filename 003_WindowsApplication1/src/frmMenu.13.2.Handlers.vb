@@ -323,13 +323,6 @@ Partial Public Class frmMenu
         frmComRptLet.Show()
     End Sub
 
-    Private Sub mnuTradingMemberDetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTradingMemberDetails.ItemClick
-        MainformDisplay()
-        FrmLdTradingMemberMaster.MdiParent = Me
-        FrmLdTradingMemberMaster.Show()
-        mnuTradingMemberDetails.Enabled = False
-    End Sub
-
     Private Sub mnunsdlcloseletter_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlcloseletter.ItemClick
         frmComRptLet.MdiParent = Me
         ' This disables all seven letter items, the widest set of any letter handler.

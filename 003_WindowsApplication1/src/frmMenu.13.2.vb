@@ -15,4 +15,11 @@ Partial Public Class frmMenu
 #Region "letter"
 #End Region
 
+    Private Sub mnuTradingMemberDetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTradingMemberDetails.ItemClick
+        MainformDisplay()
+        FrmLdTradingMemberMaster.MdiParent = Me
+        FrmLdTradingMemberMaster.Show()
+        mnuTradingMemberDetails.Enabled = False
+    End Sub
+
 End Class

@@ -1016,6 +1016,8 @@ Namespace DevExpress.XtraLayout
         Public Property Spacing As Utils.Padding
         Public Property Tag As Object
         Public Property Parent As LayoutControlGroup
+        ''' <summary>Binds the item's properties (its Text) to a value, as a control's bindings do.</summary>
+        Public ReadOnly Property DataBindings As New LayoutItemBindings(Me)
 
         Public Property Visibility As Utils.LayoutVisibility
             Get
@@ -1069,6 +1071,7 @@ Namespace DevExpress.XtraLayout
             End Set
         End Property
         Public ReadOnly Property OptionsPrint As New LayoutItemOptionsPrint
+        Public Property Image As Image
         Public Sub New()
         End Sub
         Public Sub New(parent As LayoutControlGroup, control As Control)
@@ -1087,6 +1090,26 @@ Namespace DevExpress.XtraLayout
 
     Public Class SimpleLabelItem
         Inherits BaseLayoutItem
+        Public Property ImageToTextDistance As Integer
+    End Class
+
+    ''' <summary>
+    ''' A layout item's bindings: Add sets the item's property from the data source, or from its
+    ''' member when one is named.
+    ''' </summary>
+    Public Class LayoutItemBindings
+        Private ReadOnly _item As BaseLayoutItem
+        Public Sub New(item As BaseLayoutItem)
+            _item = item
+        End Sub
+        Public Sub Add(propertyName As String, dataSource As Object, dataMember As String)
+            Dim value As Object = dataSource
+            If Not String.IsNullOrEmpty(dataMember) AndAlso dataSource IsNot Nothing Then
+                value = dataSource.GetType().GetProperty(dataMember).GetValue(dataSource, Nothing)
+            End If
+            Dim prop = _item.GetType().GetProperty(propertyName)
+            prop.SetValue(_item, Convert.ChangeType(value, prop.PropertyType), Nothing)
+        End Sub
     End Class
 
     Public Class SplitterItem
@@ -1109,6 +1132,11 @@ Namespace DevExpress.XtraLayout
         Public Property GroupBordersVisible As Boolean = True
         Public Property EnableIndentsWithoutBorders As DefaultBoolean
         Public Property Expanded As Boolean = True
+        Public Property ExpandButtonLocation As Global.DevExpress.Utils.GroupElementLocation
+        ''' <summary>Takes the group out of the layout, as dragging it to the customization form does.</summary>
+        Public Sub HideToCustomization()
+            Visibility = Utils.LayoutVisibility.Never
+        End Sub
         Public ReadOnly Property CaptionImageOptions As New GroupCaptionImageOptions
         Public Property OptionsItemText As New OptionsItemText
         ''' <summary>Enables or disables the controls of every item in the group.</summary>

@@ -141,6 +141,7 @@ Namespace DevExpress.XtraEditors
     Public Class GroupControl
         Inherits PanelControl
         Public ReadOnly Property AppearanceCaption As New AppearanceObject
+        Public Property MenuManager As Object
         Public Property ShowCaption As Boolean = True
         Public Property CaptionLocation As Integer
 

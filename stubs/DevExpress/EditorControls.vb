@@ -3,6 +3,13 @@
 Imports DevExpress.Utils
 
 Namespace DevExpress.XtraEditors.Controls
+    ''' <summary>Letter case an editor converts typed text to.</summary>
+    Public Enum CharacterCasing
+        Normal = 0
+        Upper = 1
+        Lower = 2
+    End Enum
+
     Public Enum BorderStyles
         [Default]
         NoBorder

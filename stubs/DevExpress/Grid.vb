@@ -198,6 +198,14 @@ Namespace DevExpress.XtraGrid
             AddHandler e.Control.KeyDown, Sub(s, k) RaiseEvent ProcessGridKey(Me, k)
         End Sub
 
+        ''' <summary>Raised once the grid's window is created, as the grid finishes loading.</summary>
+        Public Event Load As EventHandler
+
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            RaiseEvent Load(Me, EventArgs.Empty)
+        End Sub
+
     End Class
 End Namespace
 

@@ -39,10 +39,13 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property PopupFilterMode As Integer
         Public Property PopupResizeMode As ResizeMode
 
-        Public ReadOnly Property PopupView As GridView
+        Public Property PopupView As GridView
             Get
                 Return View
             End Get
+            Set(value As GridView)
+                View = value
+            End Set
         End Property
 
         ''' <summary>The grid view the popup shows (its columns say which fields).</summary>
