@@ -1,4 +1,3 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class ReportComClient
     Inherits DevExpress.XtraReports.UI.XtraReport
 

@@ -1,6 +1,5 @@
 Option Compare Text
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ReportUtirptX
     Inherits DevExpress.XtraReports.UI.XtraReport
 

@@ -19,7 +19,6 @@ Imports DevExpress.XtraEditors.DXErrorProvider
 Imports DevExpress.Data
 Imports System.Drawing.Printing
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmDailyDataVerify
     Inherits DevExpress.XtraEditors.XtraForm
 

@@ -154,17 +154,6 @@ Partial Public Class frmMenu
         mnuLdCTCLTerminal.Enabled = False
     End Sub
 
-    Private Sub mnudailyDataVerify_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudailyDataVerify.ItemClick
-        Dim Fname As String = "LdDailyDataVerify"
-        Dim Fcaption As String = ""
-        If Checkrole(Fname, Fcaption) = False Then Exit Sub
-
-        Call MainformDisplay()
-        FrmDailyDataVerify.MdiParent = Me
-        FrmDailyDataVerify.Show()
-        mnudailyDataVerify.Enabled = False
-    End Sub
-
     Private Sub mnuCDSLCourierMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLCourierMaster.ItemClick
         Call MainformDisplay()
         ' Each click creates a new form, so disabling the item is what keeps it to one window. The

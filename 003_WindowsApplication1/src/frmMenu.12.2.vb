@@ -124,6 +124,17 @@ Partial Public Class frmMenu
         End Try
     End Sub
 
+    Private Sub mnudailyDataVerify_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudailyDataVerify.ItemClick
+        Dim Fname As String = "LdDailyDataVerify"
+        Dim Fcaption As String = ""
+        If Checkrole(Fname, Fcaption) = False Then Exit Sub
+
+        Call MainformDisplay()
+        FrmDailyDataVerify.MdiParent = Me
+        FrmDailyDataVerify.Show()
+        mnudailyDataVerify.Enabled = False
+    End Sub
+
 #End Region
 
 End Class

@@ -106,13 +106,6 @@ Partial Public Class frmMenu
         frmrept.Show()
     End Sub
 
-    Private Sub mnurptClmast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptClmast.ItemClick
-        Dim frmrept As New frmComRptClmast
-        MainformDisplay()
-        frmrept.MdiParent = Me
-        frmrept.Show()
-    End Sub
-
     Private Sub DisplayInfo_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles DisplayInfo.ItemClick
         Dim prole As String = "Displaysetting"
         Dim pchoice As String = ""

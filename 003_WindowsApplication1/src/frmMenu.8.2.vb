@@ -10,6 +10,13 @@ Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
     <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub mnurptClmast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptClmast.ItemClick
+        Dim frmrept As New frmComRptClmast
+        MainformDisplay()
+        frmrept.MdiParent = Me
+        frmrept.Show()
+    End Sub
+
     Private Sub setCapsLockStatus()
         Dim capsLockStatus As Integer = 0
         ' Nonzero while Caps Lock is toggled on (read through WinForms, which also works where user32 is missing).

@@ -56,6 +56,19 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             Appearance.Bind(Me)
         End Sub
+
+        Private _loaded As Boolean
+        ''' <summary>True until the form has loaded: while its designer's InitializeComponent and its Load handlers run.</summary>
+        Protected ReadOnly Property IsInitializing As Boolean
+            Get
+                Return Not _loaded
+            End Get
+        End Property
+
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            MyBase.OnLoad(e)
+            _loaded = True
+        End Sub
     End Class
 
     Public Class XtraUserControl

@@ -377,6 +377,11 @@ Namespace DevExpress.XtraGrid.Columns
             View?.BestFitColumn(Me)
         End Sub
 
+        ''' <summary>Groups the view's rows by this column.</summary>
+        Public Sub Group()
+            If GroupIndex < 0 Then GroupIndex = 0
+        End Sub
+
         Public Overrides Function ToString() As String
             Return GetCaption
         End Function

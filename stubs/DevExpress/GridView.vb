@@ -1144,6 +1144,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 c.Width = CInt(r("Width"))
             Next
         End Sub
+
+        Public Property BestFitMaxRowCount As Integer = -1
     End Class
 End Namespace
 

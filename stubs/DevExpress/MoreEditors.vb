@@ -254,6 +254,13 @@ Namespace DevExpress.XtraVerticalGrid.Rows
         Public Property Fixed As FixedStyle
         Public Property InternalFixed As FixedStyle
         Public Property Tag As Object
+
+        ''' <summary>The kind of row: 0 a category row, 1 an editor row.</summary>
+        Public Overridable ReadOnly Property XtraRowTypeID As Integer
+            Get
+                Return If(TypeOf Me Is CategoryRow, 0, 1)
+            End Get
+        End Property
     End Class
 
     Public Enum FixedStyle
@@ -384,6 +391,8 @@ Namespace DevExpress.XtraVerticalGrid
             _view.Columns(0).ReadOnly = True
             Controls.Add(_view)
             AddHandler _view.CellEndEdit, AddressOf ViewCellEndEdit
+            AddHandler _view.CellBeginEdit, Sub(s, e) RaiseEvent ShowingEditor(Me, e)
+            AddHandler _view.Scroll, Sub(s, e) If e.ScrollOrientation = ScrollOrientation.VerticalScroll Then RaiseEvent TopVisibleRowIndexChanged(Me, New Events.IndexChangedEventArgs(e.NewValue, e.OldValue))
         End Sub
 
         Friend Sub Adopt(row As Rows.BaseRow)
@@ -426,6 +435,7 @@ Namespace DevExpress.XtraVerticalGrid
                 _record = value
                 ShowRows()
                 RaiseEvent RecordChanged(Me, New Events.IndexChangedEventArgs(value, old))
+                RaiseEvent FocusedRecordChanged(Me, New Events.IndexChangedEventArgs(value, old))
             End Set
         End Property
 
@@ -520,5 +530,30 @@ Namespace DevExpress.XtraVerticalGrid
         Public Sub BestFit()
             _view.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
         End Sub
+
+        Public Event FocusedRecordChanged As Events.IndexChangedEventHandler
+        Public Event ShowingEditor As System.ComponentModel.CancelEventHandler
+        Public Event TopVisibleRowIndexChanged As Events.IndexChangedEventHandler
+        Public Property ImageList As Object
+
+        ''' <summary>The first row shown at the top of the grid.</summary>
+        Public Property TopVisibleRowIndex As Integer
+            Get
+                Return Math.Max(0, _view.FirstDisplayedScrollingRowIndex)
+            End Get
+            Set(value As Integer)
+                If value >= 0 AndAlso value < _view.Rows.Count Then _view.FirstDisplayedScrollingRowIndex = value
+            End Set
+        End Property
+
+        ''' <summary>The record shown (the grid shows one record at a time).</summary>
+        Public Property LeftVisibleRecord As Integer
+            Get
+                Return RecordIndex
+            End Get
+            Set(value As Integer)
+                RecordIndex = value
+            End Set
+        End Property
     End Class
 End Namespace

@@ -62,13 +62,31 @@ Namespace DevExpress.XtraReports.UI
         Public ReadOnly Property Formatting As New FormattingRuleFormatting
     End Class
 
-    ''' <summary>A WinForms control printed in a report: its text is printed.</summary>
+    ''' <summary>A WinForms control printed in a report: its text is printed, a grid its column captions and rows.</summary>
     Public Class WinControlContainer
         Inherits XRControl
         Public Property WinControl As Control
         Protected Overrides Function PrintedText() As String
             Return WinControl?.Text
         End Function
+
+        Friend Overrides Sub PrintInto(cells As List(Of Tuple(Of PointF, String)), row As Object, offset As PointF)
+            Dim view = TryCast(TryCast(WinControl, Global.DevExpress.XtraGrid.GridControl)?.MainView, Global.DevExpress.XtraGrid.Views.Grid.GridView)
+            If view Is Nothing Then
+                MyBase.PrintInto(cells, row, offset)
+                Return
+            End If
+            If Not Prepare(row) Then Return
+            Dim at As New PointF(offset.X + LocationF.X, offset.Y + LocationF.Y)
+            Dim cols = view.VisibleColumns
+            For c = 0 To cols.Count - 1
+                cells.Add(Tuple.Create(New PointF(at.X + c, at.Y), If(String.IsNullOrEmpty(cols(c).Caption), cols(c).FieldName, cols(c).Caption)))
+                For r = 0 To view.DataRowCount - 1
+                    cells.Add(Tuple.Create(New PointF(at.X + c, at.Y + 12 * (r + 1)), view.GetRowCellDisplayText(r, cols(c))))
+                Next
+            Next
+            RaiseAfterPrint()
+        End Sub
     End Class
 End Namespace
 

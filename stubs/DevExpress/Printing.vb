@@ -20,6 +20,9 @@ Namespace DevExpress.Drawing
         Public Sub New(name As String, size As Single, style As DXFontStyle, unit As DXGraphicsUnit)
             Me.New(name, size, style)
         End Sub
+        Public Sub New(name As String, size As Single, style As DXFontStyle, unit As DXGraphicsUnit, additionalProperties As DXFontAdditionalProperty())
+            Me.New(name, size, style)
+        End Sub
         Public ReadOnly Property Name As String
         Public ReadOnly Property Size As Single
         Public ReadOnly Property Style As FontStyle
@@ -53,6 +56,17 @@ Namespace DevExpress.Drawing
         Inch
         Document
         Millimeter
+    End Enum
+End Namespace
+
+Namespace DevExpress.Drawing.Printing
+    Public Enum DXPaperKind
+        Custom = 0
+        Letter = 1
+        Legal = 5
+        A3 = 8
+        A4 = 9
+        A5 = 11
     End Enum
 End Namespace
 

@@ -316,10 +316,28 @@ Namespace DevExpress.XtraReports.UI
         Public Property AutoWidth As Boolean
         Public Property Angle As Single
         Protected Overrides Function PrintedText() As String
-            If Summary IsNot Nothing AndAlso Summary.Running <> SummaryRunning.None AndAlso DataBindings("Text") Is Nothing Then Return FormatValue(Summary.Result(), Summary.FormatString)
+            If Summary IsNot Nothing AndAlso Summary.Running <> SummaryRunning.None AndAlso DataBindings("Text") Is Nothing Then
+                Dim e As New TextFormatEventArgs(Summary.FormatString, Summary.Result(), FormatValue(Summary.Result(), Summary.FormatString))
+                RaiseEvent SummaryCalculated(Me, e)
+                Return e.Text
+            End If
             Return Text
         End Function
+        Public Event SummaryCalculated As TextFormatEventHandler
     End Class
+
+    ''' <summary>A summary's value and the text it prints as; a SummaryCalculated handler may change the text.</summary>
+    Public Class TextFormatEventArgs
+        Inherits EventArgs
+        Public Sub New(format As String, value As Object, text As String)
+            Me.Format = format : Me.Value = value : Me.Text = text
+        End Sub
+        Public Property Format As String
+        Public ReadOnly Property Value As Object
+        Public Property Text As String
+    End Class
+
+    Public Delegate Sub TextFormatEventHandler(sender As Object, e As TextFormatEventArgs)
 
     Public Class XRRichText
         Inherits XRLabel
@@ -458,6 +476,8 @@ Namespace DevExpress.XtraReports.UI
             RaiseAfterPrint()
             Return lines
         End Function
+        ''' <summary>Whether the designer shows the band opened; printing does not depend on it.</summary>
+        Public Property Expanded As Boolean = True
     End Class
 
     Public Class SubBand
@@ -707,6 +727,14 @@ Namespace DevExpress.XtraReports.UI
         Public Sub Print(printerName As String)
             ShowPreview()
         End Sub
+
+        ''' <summary>Asks for the report's data (DataSourceDemanded) before it is printed.</summary>
+        Public Sub FillDataSource()
+            RaiseEvent DataSourceDemanded(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>The language of the report's scripts (ScriptsSource); the reports here hold none.</summary>
+        Public Property ScriptLanguage As Global.DevExpress.XtraReports.ScriptLanguage
     End Class
 
     ''' <summary>Shows reports: ShowPreview opens the report's preview.</summary>
@@ -734,6 +762,14 @@ Namespace DevExpress.XtraReports.UI
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
+End Namespace
+
+Namespace DevExpress.XtraReports
+    Public Enum ScriptLanguage
+        CSharp
+        VisualBasic
+        JScript
+    End Enum
 End Namespace
 
 Namespace DevExpress.XtraTabbedMdi
