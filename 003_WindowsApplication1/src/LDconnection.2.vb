@@ -158,7 +158,7 @@ Public Class LDconnection
                     Next
                     Return lcString
                 ElseIf p_CalledFrom = 1 Then
-                    If lncursorpos Is Nothing Then
+                    If lncursorpos IsNot Nothing Then
                         If ((.Parameters(lncursorpos(0)).Value.ToString().Substring(0, 2) = "99") Or
                           (.Parameters(lncursorpos(0)).Value.ToString().Substring(0, 2) = "97") Or
                           (.Parameters(lncursorpos(0)).Value.ToString().Substring(0, 2) = "96") Or

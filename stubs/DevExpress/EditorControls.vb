@@ -254,6 +254,9 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property FormatType As FormatType
         Public Property FormatString As String
         Public Property Alignment As HorzAlignment
+        Public Sub New(fieldName As String, width As Integer, caption As String)
+            Me.FieldName = fieldName : Me.Caption = caption : Me.Width = width
+        End Sub
     End Class
 
     Public Class LookUpColumnInfoCollection

@@ -34,7 +34,7 @@ Namespace Oracle.ManagedDataAccess.Client
         Private Function RownumToLimit(code As String) As String
             Dim m = RownumLimit.Match(code)
             While m.Success
-                Dim n = Long.Parse(m.Groups(2).Value) - If(m.Groups(1).Value = "<", 1, 0)
+                Dim n = Math.Max(0L, Long.Parse(m.Groups(2).Value) - If(m.Groups(1).Value = "<", 1, 0))
                 Dim depth As Integer = 0
                 Dim stopAt As Integer = m.Index + m.Length
                 While stopAt < code.Length

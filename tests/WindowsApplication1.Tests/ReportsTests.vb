@@ -1,0 +1,104 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The report screens (group C-reports) as the menu opens them for the seeded user after an HO login, against the
+' local database (db/start.sh, db/129_reports.sql). Needs an X display.
+Public Class ReportsTests
+    Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Private Shared Function Member(target As Object, name As String) As Object
+        Dim t = target.GetType()
+        Dim p = t.GetProperty(name, Hidden)
+        If p IsNot Nothing Then Return p.GetValue(target)
+        Return t.GetField(name, Hidden).GetValue(target)
+    End Function
+
+    Private Shared Sub Run(target As Object, name As String, ParamArray args As Object())
+        target.GetType().GetMethod(name, Hidden).Invoke(target, args)
+    End Sub
+
+    ''' <summary>Logs the seeded user in (HO) through frmLogin's own code and opens frmMenu.</summary>
+    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+        Dim menu As New WindowsApplication1.frmMenu()
+        LoginTests.Answering(Sub() menu.Show())
+        Return menu
+    End Function
+
+    ''' <summary>Clicks a menu item of frmMenu and gives the screen it opened.</summary>
+    Private Shared Function Open(Of T As Form)(menu As WindowsApplication1.frmMenu, item As String) As T
+        Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
+        Application.DoEvents()
+        Assert.Empty(shown)
+        Return menu.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>Runs the action and gives the rows of the grids in the windows it shows modally (the report's
+    ''' preview, the spreadsheet), one line of tab-separated cells each, closing those windows.</summary>
+    Private Shared Function ShownRows(action As Action) As List(Of String)
+        Dim rows As New List(Of String)
+        Dim timer As New Timer With {.Interval = 300}
+        AddHandler timer.Tick, Sub()
+                                   For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                       For Each g In AllControls(f).OfType(Of DataGridView)()
+                                           For Each r As DataGridViewRow In g.Rows
+                                               rows.Add(String.Join(vbTab, r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.FormattedValue))))
+                                           Next
+                                       Next
+                                       f.Close()
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Stop()
+        End Try
+        Return rows
+    End Function
+
+    Private Shared Iterator Function AllControls(c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each x In AllControls(child)
+                Yield x
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub ClientMasterReportListsTheTickedColumnsAndPrintsThem()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmComRptClmast)(menu, "mnurptClmast")
+            ' The LD columns of tblColumns, as the user ticks them and names their headings.
+            Dim ld = CType(Member(screen, "grVwLdBack"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal(2, ld.RowCount)
+            For r = 0 To ld.RowCount - 1
+                ld.SetRowCellValue(r, "NLDSELECT", 1)
+                ld.SetRowCellValue(r, "CLDCAPTION", ld.GetRowCellValue(r, "CLDCONTROLCAPTION"))
+            Next
+            ' Leaving the column tabs lists the ticked columns as sort fields; the user picks the branch.
+            Run(screen, "tabMain_Validated", screen, EventArgs.Empty)
+            CType(Member(screen, "leSortOrder"), DevExpress.XtraEditors.LookUpEdit).EditValue = "TBLLDCLDETAILS.CBRANCHCODE"
+            ' The toolbar's Refresh and Ok (frmRefresh, frmReport): the built LDToolBar names its buttons "&Refresh$3",
+            ' not "Refresh" as the screen's ItemClick expects, so the test calls what the buttons stand for.
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "frmRefresh")))
+            Dim details = CType(Member(screen, "GrVwAllDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal(2, details.RowCount)
+            Assert.Equal("C0002", details.GetRowCellValue(0, "Client Code"))
+            Assert.Equal("BR01", details.GetRowCellValue(0, "Branch Code"))
+            ' Ok prints the rows through the client master report (RptComClmast) and shows its preview.
+            Dim printed = ShownRows(Sub() Run(screen, "frmReport"))
+            Assert.Contains(printed, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI") AndAlso l.Contains("BR01"))
+            Assert.Contains(printed, Function(l) l.Contains("C0001") AndAlso l.Contains("F001"))
+            ' Excel puts the rows into the program's spreadsheet window (FrmSpreadSheet).
+            Dim exported = ShownRows(Sub() Run(screen, "frmExcel"))
+            Assert.Contains(exported, Function(l) l.Contains("C0002") AndAlso l.Contains("BR01"))
+        End Using
+    End Sub
+End Class
