@@ -20,9 +20,6 @@ Namespace DevExpress.Drawing
         Public Sub New(name As String, size As Single, style As DXFontStyle, unit As DXGraphicsUnit)
             Me.New(name, size, style)
         End Sub
-        Public Sub New(name As String, size As Single, style As DXFontStyle, unit As DXGraphicsUnit, additionalProperties As DXFontAdditionalProperty())
-            Me.New(name, size, style)
-        End Sub
         Public ReadOnly Property Name As String
         Public ReadOnly Property Size As Single
         Public ReadOnly Property Style As FontStyle
@@ -37,6 +34,9 @@ Namespace DevExpress.Drawing
         Public Shared Widening Operator CType(f As DXFont) As Font
             Return If(f Is Nothing, Nothing, New Font(f.Name, f.Size, f.Style))
         End Operator
+        Public Sub New(name As String, size As Single, style As DXFontStyle, unit As DXGraphicsUnit, additionalProperties As DXFontAdditionalProperty())
+            Me.New(name, size, style)
+        End Sub
     End Class
 
     <Flags>
@@ -56,17 +56,6 @@ Namespace DevExpress.Drawing
         Inch
         Document
         Millimeter
-    End Enum
-End Namespace
-
-Namespace DevExpress.Drawing.Printing
-    Public Enum DXPaperKind
-        Custom = 0
-        Letter = 1
-        Legal = 5
-        A3 = 8
-        A4 = 9
-        A5 = 11
     End Enum
 End Namespace
 
@@ -329,4 +318,11 @@ Namespace DevExpress.XtraPrinting.Drawing
         End Sub
     End Class
 
+End Namespace
+
+Namespace DevExpress.Drawing.Printing
+    Public Enum DXPaperKind
+        A4 = 9
+        Tabloid = 3
+    End Enum
 End Namespace

@@ -38,6 +38,12 @@ Public Class ReportsTests
         Return menu.MdiChildren.OfType(Of T)().Last()
     End Function
 
+    ''' <summary>Clicks the screen's toolbar button with this name (LDToolBar's buttons on its BarManager).</summary>
+    Private Shared Sub Toolbar(screen As Form, name As String)
+        Dim manager = CType(Member(screen, "brMainMenu"), DevExpress.XtraBars.BarManager)
+        manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
+    End Sub
+
     ''' <summary>Runs the action and gives the rows of the grids in the windows it shows modally (the report's
     ''' preview, the spreadsheet), one line of tab-separated cells each, closing those windows.</summary>
     Private Shared Function ShownRows(action As Action) As List(Of String)
@@ -85,19 +91,17 @@ Public Class ReportsTests
             ' Leaving the column tabs lists the ticked columns as sort fields; the user picks the branch.
             Run(screen, "tabMain_Validated", screen, EventArgs.Empty)
             CType(Member(screen, "leSortOrder"), DevExpress.XtraEditors.LookUpEdit).EditValue = "TBLLDCLDETAILS.CBRANCHCODE"
-            ' The toolbar's Refresh and Ok (frmRefresh, frmReport): the built LDToolBar names its buttons "&Refresh$3",
-            ' not "Refresh" as the screen's ItemClick expects, so the test calls what the buttons stand for.
-            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "frmRefresh")))
+            Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Refresh")))
             Dim details = CType(Member(screen, "GrVwAllDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Equal(2, details.RowCount)
             Assert.Equal("C0002", details.GetRowCellValue(0, "Client Code"))
             Assert.Equal("BR01", details.GetRowCellValue(0, "Branch Code"))
             ' Ok prints the rows through the client master report (RptComClmast) and shows its preview.
-            Dim printed = ShownRows(Sub() Run(screen, "frmReport"))
+            Dim printed = ShownRows(Sub() Toolbar(screen, "Ok"))
             Assert.Contains(printed, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI") AndAlso l.Contains("BR01"))
             Assert.Contains(printed, Function(l) l.Contains("C0001") AndAlso l.Contains("F001"))
             ' Excel puts the rows into the program's spreadsheet window (FrmSpreadSheet).
-            Dim exported = ShownRows(Sub() Run(screen, "frmExcel"))
+            Dim exported = ShownRows(Sub() Toolbar(screen, "Excel"))
             Assert.Contains(exported, Function(l) l.Contains("C0002") AndAlso l.Contains("BR01"))
         End Using
     End Sub
