@@ -267,6 +267,9 @@ Namespace DevExpress.XtraEditors.Controls
         End Sub
         Public Property SortOrder As Global.DevExpress.Data.ColumnSortOrder
         Public Property AllowSort As DefaultBoolean
+        Public Sub New(fieldName As String, width As Integer, caption As String)
+            Me.FieldName = fieldName : Me.Caption = caption : Me.Width = width
+        End Sub
     End Class
 
     Public Class LookUpColumnInfoCollection

@@ -1152,6 +1152,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             column.Width = old
             Return width
         End Function
+
+        Public Property BestFitMaxRowCount As Integer = -1
     End Class
 End Namespace
 
