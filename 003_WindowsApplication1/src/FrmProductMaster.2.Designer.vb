@@ -38,8 +38,12 @@ Partial Class FrmProductMaster
     Friend WithEvents DNFillDisplay As DevExpress.XtraEditors.DataNavigator
     Friend WithEvents CREMARKS As DevExpress.XtraGrid.Columns.GridColumn
 
+    Private Delegate Sub ProductActionAHandler()
     Private Event ProductActionA As ProductActionAHandler
+    Private Delegate Sub ProductActionBHandler()
     Private Event ProductActionB As ProductActionBHandler
+    Private Delegate Sub ProductActionCHandler()
     Private Event ProductActionC As ProductActionCHandler
+    Private Delegate Sub ProductActionDHandler()
     Private Event ProductActionD As ProductActionDHandler
 End Class

@@ -804,4 +804,6 @@ Public Class FrmProductMaster : Implements IMenuDetails
     Private Sub GrpProductDetails_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles GrpProductDetails.Paint
 
     End Sub
+    ' Joined from FrmProductMaster.vb, the other version: the designer's component container.
+    Private components As System.ComponentModel.IContainer
 End Class

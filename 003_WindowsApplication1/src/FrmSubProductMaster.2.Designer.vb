@@ -43,7 +43,10 @@ Partial Class FrmSubProductMaster
     Friend WithEvents dtxtStartDate As DevExpress.XtraEditors.DateEdit
     Friend WithEvents DNFillDisplay As DevExpress.XtraEditors.DataNavigator
 
+    Private Delegate Sub FormNotification1Handler()
     Private Event FormNotification1 As FormNotification1Handler
+    Private Delegate Sub FormNotification2Handler()
     Private Event FormNotification2 As FormNotification2Handler
+    Private Delegate Sub FormNotification3Handler()
     Private Event FormNotification3 As FormNotification3Handler
 End Class

@@ -881,4 +881,6 @@ Public Class FrmSubProductMaster
             Menu = frmMenu.mnusubproduct
         End Get
     End Property
+    ' Joined from FrmSubProductMaster.vb, the other version: the designer's component container.
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -43,7 +43,10 @@ Partial Class frmAccCategoryMaster
     Friend WithEvents ccboNonIndDocRequired As DevExpress.XtraEditors.CheckedComboBoxEdit
     Friend WithEvents ccboIndDocRequired As DevExpress.XtraEditors.CheckedComboBoxEdit
 
+    Private Delegate Sub StateChangedEventHandler()
     Private Event StateChanged As StateChangedEventHandler
+    Private Delegate Sub DataRequestedEventHandler()
     Private Event DataRequested As DataRequestedEventHandler
+    Private Delegate Sub DataCommittedEventHandler()
     Private Event DataCommitted As DataCommittedEventHandler
 End Class

@@ -715,4 +715,6 @@ Public Class frmAccCategoryMaster
     Private Sub ccboIndDocRequired_EditValueChanged(sender As Object, e As EventArgs) Handles ccboIndDocRequired.EditValueChanged
 
     End Sub
+    ' Joined from frmAccCategoryMaster.vb, the other version: the designer's component container.
+    Private components As System.ComponentModel.IContainer
 End Class

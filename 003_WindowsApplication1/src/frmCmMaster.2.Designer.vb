@@ -31,10 +31,16 @@ Partial Class frmCmMaster
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents BtnDownload As DevExpress.XtraEditors.SimpleButton
 
+    Private Delegate Sub DocumentAddedEventHandler()
     Private Event DocumentAdded As DocumentAddedEventHandler
+    Private Delegate Sub DocumentEditedEventHandler()
     Private Event DocumentEdited As DocumentEditedEventHandler
+    Private Delegate Sub DocumentDeletedEventHandler()
     Private Event DocumentDeleted As DocumentDeletedEventHandler
+    Private Delegate Sub DocumentSavedEventHandler()
     Private Event DocumentSaved As DocumentSavedEventHandler
+    Private Delegate Sub DocumentCancelledEventHandler()
     Private Event DocumentCancelled As DocumentCancelledEventHandler
+    Private Delegate Sub DocumentRefreshedEventHandler()
     Private Event DocumentRefreshed As DocumentRefreshedEventHandler
 End Class

@@ -533,4 +533,7 @@ Partial Public Class frmEmployee
 #Region "CODING FOR FORM EVENTS"
 
 #End Region
+    ' Joined from frmEmployee.7.vb, which repeats the designer's Dispose: the mode and the close flag.
+    Private mCucat As String
+    Private mbFormClose As Boolean
 End Class

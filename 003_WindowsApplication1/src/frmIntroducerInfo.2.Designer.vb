@@ -50,7 +50,10 @@ Partial Class frmIntroducerInfo
     Friend WithEvents lblIntroducername As DevExpress.XtraEditors.LabelControl
     Friend WithEvents lblIntroducerCode As DevExpress.XtraEditors.LabelControl
 
+    Private Delegate Sub Notification1Handler()
     Private Event Notification1 As Notification1Handler
+    Private Delegate Sub Notification2Handler()
     Private Event Notification2 As Notification2Handler
+    Private Delegate Sub Notification3Handler()
     Private Event Notification3 As Notification3Handler
 End Class

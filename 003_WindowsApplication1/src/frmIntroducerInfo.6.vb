@@ -834,4 +834,6 @@ Public Class frmIntroducerInfo
     End Sub
 #End Region
 
+    ' Joined from frmIntroducerInfo.vb, the other version: the designer's component container.
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -32,13 +32,6 @@ Partial Public Class frmMenu
         Me.mnuagent.Enabled = False
     End Sub
 
-    Private Sub mnuEmployee_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEmployee.ItemClick
-        MainformDisplay()
-        frmEmployee.MdiParent = Me
-        frmEmployee.Show()
-        Me.mnuEmployee.Enabled = False
-    End Sub
-
     Private Sub MastInfo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MastInfo.ItemClick
         '' check LdSchil dll for BUG-5791
         'Bug 5946
@@ -77,20 +70,6 @@ Partial Public Class frmMenu
         frmidbidstmast.MdiParent = Me
         frmidbidstmast.Show()
         Me.mnuNorbenoDST.Enabled = False
-    End Sub
-
-    Private Sub mnudocmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudocmaster.ItemClick
-        MainformDisplay()
-        frmCmMaster.MdiParent = Me
-        frmCmMaster.Show()
-        Me.mnudocmaster.Enabled = False
-    End Sub
-
-    Private Sub mnudocproofmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudocproofmaster.ItemClick
-        MainformDisplay()
-        frmCmProofMaster.MdiParent = Me
-        frmCmProofMaster.Show()
-        Me.mnudocproofmaster.Enabled = False
     End Sub
 
     Private Sub mnuidbisourcebankbranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebankbranch.ItemClick
@@ -148,13 +127,6 @@ Partial Public Class frmMenu
         Me.mnuCDSLBranch.Enabled = False
     End Sub
 
-    Private Sub mIntroducer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mIntroducer.ItemClick
-        MainformDisplay()
-        frmIntroducerInfo.MdiParent = Me
-        frmIntroducerInfo.Show()
-        mIntroducer.Enabled = False
-    End Sub
-
     Private Sub mnuNorbenoFranchisee_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoFranchisee.ItemClick
         MainformDisplay()
         frmidbifranchiseemast.MdiParent = Me
@@ -167,13 +139,6 @@ Partial Public Class frmMenu
         frmidbiprofilemast.MdiParent = Me
         frmidbiprofilemast.Show()
         Me.mnuNorbenoProfile.Enabled = False
-    End Sub
-
-    Private Sub mnureason_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnureason.ItemClick
-        MainformDisplay()
-        frmRejReasonMaster.MdiParent = Me
-        frmRejReasonMaster.Show()
-        Me.mnureason.Enabled = False
     End Sub
 
     Private Sub mnuidbiagentcategory_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbiagentcategory.ItemClick
@@ -258,13 +223,6 @@ Partial Public Class frmMenu
         frmNORBENOStateMast.MdiParent = Me
         frmNORBENOStateMast.Show()
         Me.mnuNorbenoState.Enabled = False
-    End Sub
-
-    Private Sub ProfileInfo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ProfileInfo.ItemClick
-        MainformDisplay()
-        frmProfileSetting.MdiParent = Me
-        frmProfileSetting.Show()
-        Me.ProfileInfo.Enabled = False
     End Sub
 
     Private Sub mnucompparameter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucompparameter.ItemClick

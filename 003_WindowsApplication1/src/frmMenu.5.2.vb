@@ -236,4 +236,46 @@ Partial Public Class frmMenu
     '' BUG.8509
     'BUG-8509
 
+    Private Sub mnudocmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudocmaster.ItemClick
+        MainformDisplay()
+        frmCmMaster.MdiParent = Me
+        frmCmMaster.Show()
+        Me.mnudocmaster.Enabled = False
+    End Sub
+
+    Private Sub mnudocproofmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudocproofmaster.ItemClick
+        MainformDisplay()
+        frmCmProofMaster.MdiParent = Me
+        frmCmProofMaster.Show()
+        Me.mnudocproofmaster.Enabled = False
+    End Sub
+
+    Private Sub mnuEmployee_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEmployee.ItemClick
+        MainformDisplay()
+        frmEmployee.MdiParent = Me
+        frmEmployee.Show()
+        Me.mnuEmployee.Enabled = False
+    End Sub
+
+    Private Sub mIntroducer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mIntroducer.ItemClick
+        MainformDisplay()
+        frmIntroducerInfo.MdiParent = Me
+        frmIntroducerInfo.Show()
+        mIntroducer.Enabled = False
+    End Sub
+
+    Private Sub ProfileInfo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ProfileInfo.ItemClick
+        MainformDisplay()
+        frmProfileSetting.MdiParent = Me
+        frmProfileSetting.Show()
+        Me.ProfileInfo.Enabled = False
+    End Sub
+
+    Private Sub mnureason_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnureason.ItemClick
+        MainformDisplay()
+        frmRejReasonMaster.MdiParent = Me
+        frmRejReasonMaster.Show()
+        Me.mnureason.Enabled = False
+    End Sub
+
 End Class

@@ -65,13 +65,6 @@ Partial Public Class frmMenu
         mnuChgPassword.Enabled = False
     End Sub
 
-    Private Sub mnusubproduct_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnusubproduct.ItemClick
-        MainformDisplay()
-        FrmSubProductMaster.MdiParent = Me
-        FrmSubProductMaster.Show()
-        mnusubproduct.Enabled = False
-    End Sub
-
     Private Sub mnubractivation_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnubractivation.ItemClick
         ' Same effect as the Not Checkrole form used in the other handlers: a refused role exits
         ' before any form opens or any item is disabled.

@@ -42,4 +42,11 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnusubproduct_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnusubproduct.ItemClick
+        MainformDisplay()
+        FrmSubProductMaster.MdiParent = Me
+        FrmSubProductMaster.Show()
+        mnusubproduct.Enabled = False
+    End Sub
+
 End Class

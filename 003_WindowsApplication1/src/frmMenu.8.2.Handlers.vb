@@ -9,13 +9,6 @@ Imports System.Data.SqlClient
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuproductmast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuproductmast.ItemClick
-        MainformDisplay()
-        FrmProductMaster.MdiParent = Me
-        FrmProductMaster.Show()
-        mnuproductmast.Enabled = False
-    End Sub
-
     Private Sub VerifyInfi_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles VerifyInfi.ItemClick
         lcCheckConnect = checkconnection()
         If lcCheckConnect = "Y" Then
@@ -132,18 +125,6 @@ Partial Public Class frmMenu
         mnUser.Enabled = False
     End Sub
 
-    Private Sub mnulabel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulabel.ItemClick
-        Dim prole As String = "Masterlabel"
-        ' pchoice is passed to Checkrole; most callers here pass an empty string.
-        Dim pchoice As String = "Master Label Identifier"
-        If Checkrole(prole, pchoice) = False Then Exit Sub
-
-        MainformDisplay()
-        frmMasterLabel.MdiParent = Me
-        frmMasterLabel.Show()
-        mnulabel.Enabled = False
-    End Sub
-
     Private Sub mnuInitBatch_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInitBatch.ItemClick
         Dim prole As String = "Reinitbatch"
         Dim pchoice As String = ""
@@ -191,14 +172,6 @@ Partial Public Class frmMenu
         frmNSDLPOAmaster.MdiParent = Me
         frmNSDLPOAmaster.Show()
         nsdlpoa.Enabled = False
-    End Sub
-
-    Private Sub mnujrgschmmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnujrgschmmaster.ItemClick
-
-        MainformDisplay()
-        frmVELNEDEXSchemeMaster.MdiParent = Me
-        frmVELNEDEXSchemeMaster.Show()
-        mnujrgschmmaster.Enabled = False
     End Sub
 
     Private Sub menuclquery_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles menuclquery.ItemClick

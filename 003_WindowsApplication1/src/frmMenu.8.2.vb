@@ -217,4 +217,31 @@ Partial Public Class frmMenu
     Private Sub mnuIDBIwelcome_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
     End Sub
 
+    Private Sub mnulabel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulabel.ItemClick
+        Dim prole As String = "Masterlabel"
+        ' pchoice is passed to Checkrole; most callers here pass an empty string.
+        Dim pchoice As String = "Master Label Identifier"
+        If Checkrole(prole, pchoice) = False Then Exit Sub
+
+        MainformDisplay()
+        frmMasterLabel.MdiParent = Me
+        frmMasterLabel.Show()
+        mnulabel.Enabled = False
+    End Sub
+
+    Private Sub mnuproductmast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuproductmast.ItemClick
+        MainformDisplay()
+        FrmProductMaster.MdiParent = Me
+        FrmProductMaster.Show()
+        mnuproductmast.Enabled = False
+    End Sub
+
+    Private Sub mnujrgschmmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnujrgschmmaster.ItemClick
+
+        MainformDisplay()
+        frmVELNEDEXSchemeMaster.MdiParent = Me
+        frmVELNEDEXSchemeMaster.Show()
+        mnujrgschmmaster.Enabled = False
+    End Sub
+
 End Class

@@ -111,14 +111,6 @@ Partial Public Class frmMenu
         lfrm.Show()
     End Sub
 
-    Private Sub mnuCouriermast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCouriermast.ItemClick
-
-        MainformDisplay()
-        frmCourierMaster.MdiParent = Me
-        frmCourierMaster.Show()
-        mnuCouriermast.Enabled = False
-    End Sub
-
     Private Sub mnuErrorLog_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuErrorLog.ItemClick
         Dim lsrole As String = "ErrorLog"
         Dim lsmenu As String = ""

@@ -171,4 +171,12 @@ Partial Public Class frmMenu
         ntmcount = 0
     End Sub
 
+    Private Sub mnuCouriermast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCouriermast.ItemClick
+
+        MainformDisplay()
+        frmCourierMaster.MdiParent = Me
+        frmCourierMaster.Show()
+        mnuCouriermast.Enabled = False
+    End Sub
+
 End Class

@@ -38,9 +38,13 @@ Partial Class frmProfileSetting
     Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
     Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
 
+    Private Delegate Sub ProfileSettingEvent1Handler()
     Private Event ProfileSettingEvent1 As ProfileSettingEvent1Handler
+    Private Delegate Sub ProfileSettingEvent2Handler()
     Private Event ProfileSettingEvent2 As ProfileSettingEvent2Handler
+    Private Delegate Sub ProfileSettingEvent3Handler()
     Private Event ProfileSettingEvent3 As ProfileSettingEvent3Handler
+    Private Delegate Sub ProfileSettingEvent4Handler()
     Private Event ProfileSettingEvent4 As ProfileSettingEvent4Handler
 
 End Class

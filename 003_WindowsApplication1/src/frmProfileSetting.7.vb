@@ -809,4 +809,6 @@ Public Class frmProfileSetting
         End Try
     End Sub
 
+    ' Joined from frmProfileSetting.vb, the other version: the designer's component container.
+    Private components As System.ComponentModel.IContainer
 End Class

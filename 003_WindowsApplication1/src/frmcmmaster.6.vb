@@ -1208,4 +1208,6 @@ Partial Public Class frmCmMaster
     End Sub
 #End Region
 
+    ' Joined from frmCmMaster.vb, the other version: the designer's component container.
+    Private components As System.ComponentModel.IContainer
 End Class

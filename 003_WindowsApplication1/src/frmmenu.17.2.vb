@@ -8,4 +8,21 @@ Imports DevExpress.XtraSplashScreen
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
+    ''' <summary>
+    ''' Each handler below follows one pattern: attach the screen to this window, show it, then
+    ''' disable the menu item that opened it. Referencing a form by its class name uses the Visual
+    ''' Basic default instance. That instance is created on first use and created again once the
+    ''' previous one has been closed and disposed, so reopening a screen after closing it gives a
+    ''' fresh form.
+    ''' </summary>
+    Private Sub mnuPortfolioMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPortfolioMaster.ItemClick
+        ' Setting MdiParent only works while this form is an MDI container; otherwise Windows
+        ' Forms throws an ArgumentException.
+        frmPortfolioMaster.MdiParent = Me
+        frmPortfolioMaster.Show()
+        ' Disabling the item means the same default instance cannot be shown again while it is
+        ' already open as a child window.
+        mnuPortfolioMaster.Enabled = False
+    End Sub
+
 End Class
