@@ -59,6 +59,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function CreateEditor() As BaseEdit
             Return New GridLookUpEdit()
         End Function
+        ''' <summary>Editors that the popup view's columns use.</summary>
+        Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
     End Class
 
     Public Class RepositoryItemGridLookUpEdit
