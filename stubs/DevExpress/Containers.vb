@@ -775,6 +775,13 @@ Namespace DevExpress.XtraTab
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
+
+        ''' <summary>The pages take the control's size at once, as its designer gives it, not when its suspended
+        ''' layout resumes: what the designer docks and anchors on a page is placed against the page's real size.</summary>
+        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+            Pages.Size = ClientSize
+            MyBase.OnSizeChanged(e)
+        End Sub
     End Class
 End Namespace
 
