@@ -127,10 +127,12 @@ Namespace DevExpress.XtraEditors
                 _window = New Popup.PopupContainerForm
                 AddHandler _window.Deactivate, Sub() CloseWindow(PopupCloseMode.Normal)
             End If
+            ' The window takes the control's designed size before the control fills the window.
+            Dim size As New Size(Math.Max(Width, content.Width), content.Height)
             content.Parent = _window
             content.Dock = DockStyle.Fill
             content.Visible = True
-            _window.ClientSize = New Size(Math.Max(Width, content.Width), content.Height)
+            _window.ClientSize = size
             _window.Location = PointToScreen(New Point(0, Height))
             RaisePopupEvents()
             _window.Show(FindForm())
