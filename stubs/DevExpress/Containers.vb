@@ -127,10 +127,12 @@ Namespace DevExpress.XtraEditors
                 _window = New Popup.PopupContainerForm
                 AddHandler _window.Deactivate, Sub() CloseWindow(PopupCloseMode.Normal)
             End If
+            ' The window takes the control's designed size before the control fills the window.
+            Dim size As New Size(Math.Max(Width, content.Width), content.Height)
             content.Parent = _window
             content.Dock = DockStyle.Fill
             content.Visible = True
-            _window.ClientSize = New Size(Math.Max(Width, content.Width), content.Height)
+            _window.ClientSize = size
             _window.Location = PointToScreen(New Point(0, Height))
             RaisePopupEvents()
             _window.Show(FindForm())
@@ -809,6 +811,13 @@ Namespace DevExpress.XtraTab
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+        ''' <summary>The pages take the control's size at once, as its designer gives it, not when its suspended
+        ''' layout resumes: what the designer docks and anchors on a page is placed against the page's real size.</summary>
+        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+            Pages.Size = ClientSize
+            MyBase.OnSizeChanged(e)
         End Sub
     End Class
 End Namespace
