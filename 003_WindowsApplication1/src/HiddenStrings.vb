@@ -1,0 +1,62 @@
+' The program's readers of its hidden string table, under the names its files call them; no file held them. Each
+' gives the string at offset n of that table, 008's Resources.StringResources, which is not in the repository, so
+' every lookup gives Nothing (README, Hidden strings). Nothing here decodes: a reader only hands the offset on.
+Namespace Global.A
+    Friend NotInheritable Class ccdeda7cb7de18ad0e3a33e70934b377d
+        Public Shared Function cda349dbc7c82f72eec74e03f8d61da9b(ByVal n As Integer) As String
+            Return Global.Resources.StringResources.ReadString(n)
+        End Function
+    End Class
+End Namespace
+
+Namespace Global
+    Public NotInheritable Class StringTable
+        Public Shared Function GetString(ByVal n As Integer) As String
+            Return Global.Resources.StringResources.ReadString(n)
+        End Function
+        Public Shared Function GetText(ByVal n As Integer) As String
+            Return GetString(n)
+        End Function
+        Public Shared Function Lookup(ByVal n As Integer) As String
+            Return GetString(n)
+        End Function
+        Public Shared Function Text(ByVal n As Integer) As String
+            Return GetString(n)
+        End Function
+        Public Shared Function Decode(ByVal n As Integer) As String
+            Return GetString(n)
+        End Function
+    End Class
+
+    Public NotInheritable Class StringStore
+        Public Shared Function GetString(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Shared Function GetText(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
+
+    Public NotInheritable Class EncodedStrings
+        Public Shared Function GetString(ByVal n As Integer) As String
+            Return Global.StringTable.GetString(n)
+        End Function
+        Public Shared Function Decode(ByVal n As Integer) As String
+            Return Global.StringTable.GetString(n)
+        End Function
+        Public NotInheritable Class StringTable
+            Public Shared Function GetString(ByVal n As Integer) As String
+                Return Global.StringTable.GetString(n)
+            End Function
+        End Class
+    End Class
+
+    Public Module HiddenStringReaders
+        Public Function gctext(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function DecodeString(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Module
+End Namespace
