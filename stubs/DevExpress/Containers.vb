@@ -810,7 +810,16 @@ Namespace DevExpress.XtraTab
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
+        ''' <summary>When a middle click on a tab header fires; the stand-in's tabs take no middle clicks, so it is only held.</summary>
+        Public Property TabMiddleClickFiringMode As TabMiddleClickFiringMode
     End Class
+
+    Public Enum TabMiddleClickFiringMode
+        [Default]
+        MouseDown
+        MouseUp
+        None
+    End Enum
 End Namespace
 
 Namespace DevExpress.XtraRichEdit

@@ -267,6 +267,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If _syncing OrElse Dgv.CurrentCell Is Nothing Then Return
             Dim row = Dgv.CurrentCell.RowIndex
             If row <> _focused Then
+                If Not AllowLeaveRow() Then SyncFocusToGrid() : Return
                 Dim prev = _focused
                 _focused = row
                 RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, row))
@@ -301,6 +302,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim rows = Me.Rows()
                 If rows Is Nothing OrElse value < 0 OrElse value >= rows.Count Then Return
                 If value = _focused Then Return
+                If Not AllowLeaveRow() Then Return
                 Dim prev = _focused
                 _focused = value
                 If Not OptionsSelection.MultiSelect Then _selected.Clear() : _selected.Add(value)
@@ -750,6 +752,16 @@ Namespace DevExpress.XtraGrid.Views.Base
             Next
             c.Width = w + 12
         End Sub
+
+        ''' <summary>Raised before the focus leaves a row; a handler that sets Allow to False keeps the focus there.</summary>
+        Public Event BeforeLeaveRow As RowAllowEventHandler
+
+        Private Function AllowLeaveRow() As Boolean
+            If _focused < 0 Then Return True
+            Dim e As New RowAllowEventArgs(_focused, True)
+            RaiseEvent BeforeLeaveRow(Me, e)
+            Return e.Allow
+        End Function
     End Class
 End Namespace
 
