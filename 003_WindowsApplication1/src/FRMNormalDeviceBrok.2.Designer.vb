@@ -1,5 +1,5 @@
 Partial Public Class frmNormalDeviceBrok
-    Inherits LdLibarary.FrmLdBase
+    Inherits FrmLdBase
 
     Private WithEvents imageCollection1 As DevExpress.Utils.ImageCollection
     Friend WithEvents LayCtrlNarration As DevExpress.XtraLayout.LayoutControl

@@ -3,7 +3,6 @@ Imports CCMService.Entity
 Imports CCMService.Common
 Imports CCMNewAPIClass
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmBrokschemeMaster
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
@@ -69,6 +68,12 @@ Partial Public Class frmBrokschemeMaster
     Private Event EVT_CELLLOSTFOCUSSTYLE As delegate_CellLostFocusStyle
     Private Event EVT_CELLPREPARING As delegate_CellPrepare
     Private Event EVT_CELLLOSTFOCUS As delegate_CellLostFocus
+    Private Delegate Sub delegate_CellGetFocus()
+    Private Delegate Sub delegate_cellvalidation()
+    Private Delegate Sub delegate_CellGotFocusStyle()
+    Private Delegate Sub delegate_CellLostFocusStyle()
+    Private Delegate Sub delegate_CellPrepare()
+    Private Delegate Sub delegate_CellLostFocus()
 
     Dim mCallerHist As String
     Dim mShowMessage As Boolean

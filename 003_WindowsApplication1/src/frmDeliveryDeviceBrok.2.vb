@@ -33,7 +33,7 @@ Partial Public Class frmDeliveryDeviceBrok
         End If
     End Sub
 
-    Public Property IsDefault() As Object Implements IOperationRole.IsDefault
+    Public Property IsDefault() As Object
         Get
             Return mIsDefault
         End Get

@@ -12,6 +12,63 @@ Partial Class frmDisplayCarrybrok
     End Sub
 
     'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents LayCtrlNarration As DevExpress.XtraLayout.LayoutControl
+
+    Friend WithEvents ctxtStatus As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtChecker As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtMaker As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents colSelect As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepChkSelect As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents colFirmCode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCFIRMNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colGrpCode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents laygrpRoot As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem1 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem2 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem4 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents TabbedControlGroup1 As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents SimpleLabelItem3 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem5 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem6 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleSeparator1 As DevExpress.XtraLayout.SimpleSeparator
+
+    Friend WithEvents grConCarrybrokslab As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwCarrybrokslab As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents dtxtMinBrok As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem7 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtBrokDesc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtBrokCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkIsBrokDefault As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ColStart As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ColEnd As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ColBrok As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ColBrokRs As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RepTxtStartEnd As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepTxtBrokCode As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repCboRs As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Private WithEvents imageCollection1 As DevExpress.Utils.ImageCollection
+    Public WithEvents grconFirmDetails As DevExpress.XtraGrid.GridControl
+    Public WithEvents grVwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents chkCboEditFirmNo As DevExpress.XtraEditors.CheckedComboBoxEdit
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  

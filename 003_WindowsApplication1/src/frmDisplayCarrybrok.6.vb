@@ -631,8 +631,8 @@ Public Class frmDisplayCarrybrok
     Public Sub frmSave() Implements IZensatroOperation.frmSave
         OnSave()
     End Sub
-    Public Function GetOperationRole() As CCMService.CCMRole Implements IOperationRole.GetOperationRole
-        Return New CCMService.CCMRole("Carryforwardebrokrageadd", "Carryforwardebrokrageedit", "Carryforwardebrokragedel", Me)
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
+        Return New CCMRole("Carryforwardebrokrageadd", "Carryforwardebrokrageedit", "Carryforwardebrokragedel", Me)
     End Function
 
     Private Sub chkIsBrokDefault_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkIsBrokDefault.CheckedChanged

@@ -238,7 +238,7 @@ Partial Public Class frmDisplayDelbrok
 #End Region
 
 #Region "GetFormOperationRole"
-    Public Function GetOperationRole() As CCMService.CCMRole Implements IOperationRole.GetOperationRole
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         GetOperationRole = New CCMService.CCMRole(CCMService.CCMAccess_Type.FORM_OPERATION_ROLE, _
                                                  "FORM_OPERATIONS", _
                                                  CCMService.CCMRoleSubType.OPERATION_ROLE, _

@@ -47,7 +47,6 @@ Partial Public Class frmDisplayDelbrok
     ''' way.
     ''' </summary>
     Public pcDelBrok As String = String.Empty
-    Private Property IsPreviewKeyDown As Boolean = False
 
 #End Region
 

@@ -19,7 +19,7 @@ Partial Public Class frmDisplayOptionBrok
     ''' This holds the default-scheme flag behind IOperationRole. It is typed As Object so that it
     ''' can take either a Boolean or a "Y"/"N" string.
     ''' </summary>
-    Public Property IsDefault As Object Implements IOperationRole.IsDefault
+    Public Property IsDefault As Object
         Get
             ' This returns whichever form the setter last stored, which can be a Boolean or a
             ' "Y"/"N" string. Callers must handle both forms.

@@ -11,7 +11,6 @@ Partial Public Class frmDisplayTerminalBrok
     Private WithEvents SimpleLabelItem4 As DevExpress.XtraLayout.SimpleLabelItem
     Private WithEvents SimpleLabelItem7 As DevExpress.XtraLayout.SimpleLabelItem
 
-    Private Property IsPreviewKeyDown As Boolean
 
     Private m_IsDefault As Object
     Public Property IsDefault As Object

@@ -43,8 +43,6 @@ Partial Public Class frmDisplayTerminalBrok
 
     End Function
 #End Region
-    Public Property IsDefault As Object
-    Private Property IsPreviewKeyDown As Boolean
     Public Sub DisplayRecord(Optional ByVal Lnstr As Integer = -1, Optional pFirmNo As String = Nothing)
         ' Nothing equals 0 for an Integer, so this exits when the display table has no rows.
         If moDataTable.Rows.Count = Nothing Then

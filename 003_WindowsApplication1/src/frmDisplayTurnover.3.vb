@@ -15,7 +15,6 @@ Partial Public Class frmDisplayTurnover
     Inherits FrmLdBase
     Implements IZensatroOperation, IOperationRole
 
-    Private Property IsPreviewKeyDown As Boolean
 
     Private moFlagValue As Object
 

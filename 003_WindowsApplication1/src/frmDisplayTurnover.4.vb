@@ -9,7 +9,6 @@ Partial Public Class frmDisplayTurnover
 
     Private mGridValidator As GridValidator
 
-    Private Property IsPreviewKeyDown As Boolean
     Private Property boolChkBrokDefault As Object
 
     ''' <summary>

@@ -161,7 +161,7 @@ Partial Public Class frmDisplayTurnover
     Public Sub frmSave() Implements IZensatroOperation.frmSave
         mbSave_Click()
     End Sub
-    Public Function GetOperationRole() As CCMService.Authentication.CCMRole Implements CCMService.Authentication.IOperationRole.GetOperationRole
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         Return New CCMRole(ROLENAME, ROLEDESC, OPERATION, Me)
     End Function
 End Class

@@ -587,7 +587,7 @@ Public Class frmLanbeDexExtracharge : Inherits FrmLdBase
     ''' <summary>
     ''' The role name "Display Charges" is what role checks use for this form.
     ''' </summary>
-    Public Function GetOperationRole() As CCMService.Common.CCMRole Implements CCMService.Common.IOperationRole.GetOperationRole
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         Return New CCMRole("Display Charges", "", "", Me)
     End Function
 End Class

@@ -8,7 +8,6 @@ Partial Public Class frmNormalDeviceBrok
 
 #Region " Declaration / Properties "
 
-    Private Property IsPreviewKeyDown As Boolean
 
     Public Property IsDefault As Object
         Get

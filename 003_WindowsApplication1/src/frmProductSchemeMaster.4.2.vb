@@ -106,7 +106,7 @@ Partial Public Class frmProductSchemeMaster
                 lcArray.Add("icEmailfile¥I¥C¥" & lcEmail)
                 lcArray.Add("icSmsfile¥I¥C¥" & lcSms)
                 lcArr = Nothing
-                lcErrStr = LD_ExecProcedure("ZENSATRO.sp_Productschememasterccm", lcArray, gcUserId, gcUserPass, gcDataString(0).Item(0), 1)
+                lcErrStr = LD_ExecProcedure("ZENSATRO.sp_Productschememasterccm", lcArray, gcUserId, gcUserPass, gcDataString(0), 1)
                 ' Only a reply starting with "99" counts as success. A reply shorter than two
                 ' characters throws here and is handled by the Catch.
                 If lcErrStr.Substring(0, 2) <> "99" Then
@@ -205,7 +205,7 @@ Partial Public Class frmProductSchemeMaster
                     lcArray.Add("icSmsfile¥I¥C¥" & lcSms)
                     lcArr = Nothing
 
-                    lcErrStr = LD_ExecProcedure("ZENSATRO.sp_Productschememasterccm", lcArray, gcUserId, gcUserPass, gcDataString(0).Item(0), 1)
+                    lcErrStr = LD_ExecProcedure("ZENSATRO.sp_Productschememasterccm", lcArray, gcUserId, gcUserPass, gcDataString(0), 1)
                     ' Both outcomes show the text that follows the two-character code.
                     If lcErrStr.Substring(0, 2) <> "99" Then
                         DevExpress.XtraEditors.XtraMessageBox.Show(Trim(lcErrStr.Substring(2)), "Product Scheme Master Delete", MessageBoxButtons.OK)

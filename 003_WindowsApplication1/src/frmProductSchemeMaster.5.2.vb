@@ -172,5 +172,12 @@ Partial Public Class frmProductSchemeMaster
     Private Delegate Sub frmExitEventHandler()
     Private Delegate Sub frmRefreshEventHandler()
     Private Delegate Sub frmSaveEventHandler()
+    Private Delegate Sub ProductSchemeEventHandler1()
+    Private Delegate Sub ProductSchemeEventHandler2()
+    Private Delegate Sub ProductSchemeEventHandler3()
+    Private Delegate Sub ProductSchemeEventHandler4()
+    Private Delegate Sub ProductSchemeEventHandler5()
+    Private Delegate Sub ProductSchemeEventHandler6()
+    Private Delegate Sub ProductSchemeEventHandler7()
 
 End Class

@@ -12,5 +12,6 @@ Partial Class frmProductSchemeMaster
     End Sub
 
     'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
 End Class

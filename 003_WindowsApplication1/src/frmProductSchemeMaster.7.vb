@@ -31,13 +31,13 @@ Partial Public Class frmProductSchemeMaster
     Dim fillDatatable As New DataTable
     Private moLdcommFunc As New LDcommonFunctions
 
-    Public Event frmSave As frmSaveEventHandler
-    Public Event frmAdd As frmAddEventHandler
-    Public Event frmEdit As frmEditEventHandler
-    Public Event frmDelete As frmDeleteEventHandler
-    Public Event frmExit As frmExitEventHandler
-    Public Event frmBrowse As frmBrowseEventHandler
-    Public Event frmRefresh As frmRefreshEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmAdd As frmAddEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmExit As frmExitEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
 
     ''' <summary>
     ''' InitializeComponent must run before any other setup here, because the grids, lookups and

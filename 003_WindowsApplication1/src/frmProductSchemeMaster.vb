@@ -5,7 +5,6 @@ Imports DevExpress.XtraPrinting
 Imports System.Windows.Forms
 Imports System.Drawing.Printing
 Imports TORVEDOR.clsLdmasterdetails
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmProductSchemeMaster
     Inherits DevExpress.XtraEditors.XtraForm
 
