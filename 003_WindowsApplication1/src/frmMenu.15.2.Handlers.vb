@@ -34,13 +34,6 @@ Partial Public Class frmMenu
         mnuPcrScanUpdate.Enabled = False
     End Sub
 
-    Private Sub mnuProductschememaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuProductschememaster.ItemClick
-        MainformDisplay()
-        frmProductSchemeMaster.MdiParent = Me
-        frmProductSchemeMaster.Show()
-        mnuProductschememaster.Enabled = False
-    End Sub
-
     Private Sub MnuDebarredFileImport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MnuDebarredFileImport.ItemClick
         FrmDalvezoImpDebarred.MdiParent = Me
         FrmDalvezoImpDebarred.Show()

@@ -342,4 +342,11 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+    Private Sub mnuProductschememaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuProductschememaster.ItemClick
+        MainformDisplay()
+        frmProductSchemeMaster.MdiParent = Me
+        frmProductSchemeMaster.Show()
+        mnuProductschememaster.Enabled = False
+    End Sub
+
 End Class

@@ -174,17 +174,6 @@ Partial Public Class frmMenu
         mnuInOutMaster.Enabled = False
     End Sub
 
-    Private Sub mnuCarryBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucarryBrok.ItemClick
-        MainformDisplay()
-        ' These module flags are cleared before Show, so values left by an earlier caller do not
-        ' carry into an opening from the menu.
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayCarrybrok.MdiParent = Me
-        frmDisplayCarrybrok.Show()
-        mnucarryBrok.Enabled = False
-    End Sub
-
     Private Sub mnuDelBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDelBrok.ItemClick
         MainformDisplay()
         mbCalledFromClient = False

@@ -171,4 +171,15 @@ Partial Public Class frmMenu
         ntmcount = 0
     End Sub
 
+    Private Sub mnuCarryBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucarryBrok.ItemClick
+        MainformDisplay()
+        ' These module flags are cleared before Show, so values left by an earlier caller do not
+        ' carry into an opening from the menu.
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayCarrybrok.MdiParent = Me
+        frmDisplayCarrybrok.Show()
+        mnucarryBrok.Enabled = False
+    End Sub
+
 End Class
