@@ -13,7 +13,8 @@ Namespace Oracle.ManagedDataAccess.Client
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.NEXTVAL\b", RegexOptions.IgnoreCase), "nextval('$1')"),
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.CURRVAL\b", RegexOptions.IgnoreCase), "currval('$1')"),
             (New Regex("(?<![\w.])SYSDATE\b(?!\s*\()", RegexOptions.IgnoreCase), "oracle.sysdate()"),
-            (New Regex("(?<![\w.])ROWNUM\s*>\s*0\b", RegexOptions.IgnoreCase), "1 = 1")}
+            (New Regex("(?<![\w.])ROWNUM\s*>\s*0\b", RegexOptions.IgnoreCase), "1 = 1"),
+            (New Regex("(?<=[\w$#""])@[A-Za-z_][\w$#]*"), "")}
         Private ReadOnly RownumLimit As New Regex("(?<![\w.])ROWNUM\s*(<=|<|=)\s*(\d+)", RegexOptions.IgnoreCase)
         Private ReadOnly Rownum As New Regex("(?<![\w.])ROWNUM\b", RegexOptions.IgnoreCase)
 
