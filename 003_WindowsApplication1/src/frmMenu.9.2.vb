@@ -177,6 +177,8 @@ Partial Public Class frmMenu
         frmCourierMaster.MdiParent = Me
         frmCourierMaster.Show()
         mnuCouriermast.Enabled = False
+    End Sub
+
     Private Sub mnuCarryBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucarryBrok.ItemClick
         MainformDisplay()
         ' These module flags are cleared before Show, so values left by an earlier caller do not
