@@ -66,3 +66,19 @@ CREATE TABLE zensatro.subscribers (
   subscriber_no varchar(20), free_text7 varchar(200), free_text9 varchar(200)
 );
 INSERT INTO zensatro.subscribers VALUES ('1', 'old@localhost', 'customer@localhost');
+
+-- AutoCDSLdispin (DataService.14): the CDSL back office it reads as the encryptUsername login: the CDSL DIS API's
+-- address and key (an outside host, here 127.0.0.1:8735), and the beneficiary accounts whose DIS request it follows
+-- up; the accounts are also named without the owner, as the login's own.
+CREATE SCHEMA cdslond;
+GRANT USAGE ON SCHEMA cdslond TO dba;
+CREATE VIEW cdslond.vw_autodpyn AS
+  SELECT NULL::varchar AS act_no, 'http://127.0.0.1:8735/cdsl/dis'::varchar AS api_url,
+         '0123456789abcdef0123456789abcdef'::varchar AS api_key;
+CREATE TABLE cdslond.beneficiary_account (
+  dpam_sba_no varchar(16), account_status varchar(20), rrn varchar(50), ack_no varchar(50), dept_code numeric,
+  cdsl_app_status varchar(10), dis_flag varchar(1), ben_account_no varchar(16)
+);
+INSERT INTO cdslond.beneficiary_account VALUES ('1200000000000001', 'Pending', 'RRN0001', 'ACK0001', 101, 'P', 'N', NULL);
+GRANT ALL ON ALL TABLES IN SCHEMA cdslond TO dba;
+CREATE VIEW zensatro.beneficiary_account AS SELECT * FROM cdslond.beneficiary_account;

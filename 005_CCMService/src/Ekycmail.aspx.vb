@@ -10,9 +10,10 @@ Public Class Ekycmail
         Dim subscribername As String = ""
         subscriberno = Request("SUBSCRIBER_NO")
         Email = Request("EMAIL")
-        Dim obj1 As DataService = New DataService()
-        ' SendEkycEmail(option, file name, to, cc, bcc): the subscriber's files and mail address.
-        obj1.SendEkycEmail("", subscriberno, Email, Devicename, Status)
+        Using obj1 As DataService = New DataService()
+            ' SendEkycEmail(option, file name, to, cc, bcc): the subscriber's files and mail address.
+            obj1.SendEkycEmail("", subscriberno, Email, Devicename, Status)
+        End Using
 
     End Sub
 

@@ -32,8 +32,9 @@ Public Class downloadfile
             Logger.WriteLog(LogCategory.Debug, "" & CStr(lblnKeepAlive))
             Logger.WriteLog(LogCategory.Debug, "" & lstrFilePath)
             Logger.WriteLog(LogCategory.Debug, "" & lstrFileName)
-            Dim lobjService As New DataService()
-            Dim lblnResult As Boolean = lobjService.FtpDownloadFile(lstrFilePath, lstrHostName, lstrFileName, lstrPort, lstrUserId, lstrPassword, IIf(lblnUsePassive, 1, 0), IIf(lblnKeepAlive, 1, 0), lstrExtraPath, False)
+            Using lobjService As New DataService()
+                Dim lblnResult As Boolean = lobjService.FtpDownloadFile(lstrFilePath, lstrHostName, lstrFileName, lstrPort, lstrUserId, lstrPassword, IIf(lblnUsePassive, 1, 0), IIf(lblnKeepAlive, 1, 0), lstrExtraPath, False)
+            End Using
         Catch ex As Exception
             Logger.WriteLog(LogCategory.Debug, "" & ex.Message)
             Response.Write(ex.Message)

@@ -48,17 +48,18 @@ Public Class emailsms
             CommonMessage = Message.Replace(CHAR_ENTER, "<br/>")
             CommonEmail = Message
 
-            Dim obj As DataService = New DataService()
-            If Mode = MODE_SMS_EMAIL Or Mode = MODE_SMS Then
-                Logger.WriteLog(LogCategory.Application, "SENDSMS_BANK")
-                ' SendSMS(client number, message, user, phone number)
-                Dim msg As String = obj.SendSMS(Mobileno, CommonMessage, Devicename, Mobileno)
-            End If
-            If Mode = MODE_SMS_EMAIL Or Mode = MODE_EMAIL Then
-                Logger.WriteLog(LogCategory.Application, "SENDEMAIL_BANK")
-                ' SendEmail(client number, subject, body, user, mail address, mail type (its template), status, FTP attachment, request, transaction)
-                Dim msg As Object = obj.SendEmail(Mobileno, Subject, CommonEmail, Devicename, Email, MessageType, "", Attachment, "", "")
-            End If
+            Using obj As DataService = New DataService()
+                If Mode = MODE_SMS_EMAIL Or Mode = MODE_SMS Then
+                    Logger.WriteLog(LogCategory.Application, "SENDSMS_BANK")
+                    ' SendSMS(client number, message, user, phone number)
+                    Dim msg As String = obj.SendSMS(Mobileno, CommonMessage, Devicename, Mobileno)
+                End If
+                If Mode = MODE_SMS_EMAIL Or Mode = MODE_EMAIL Then
+                    Logger.WriteLog(LogCategory.Application, "SENDEMAIL_BANK")
+                    ' SendEmail(client number, subject, body, user, mail address, mail type (its template), status, FTP attachment, request, transaction)
+                    Dim msg As Object = obj.SendEmail(Mobileno, Subject, CommonEmail, Devicename, Email, MessageType, "", Attachment, "", "")
+                End If
+            End Using
         Catch ex As Exception
             Logger.WriteLog(LogCategory.Application, "Service Error::" & ex.Message)
             Response.Write(ex.Message)

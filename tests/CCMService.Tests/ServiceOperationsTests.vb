@@ -218,4 +218,23 @@ Partial Public Class DataServiceTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AutoCdslDisPinMarksTheAccountThatCdslAccepted()
+        ' It logs in with encryptUsername/encryptPassword; the CDSL DIS API of vw_autodpyn (127.0.0.1:8735) answers
+        ' status 000, encrypted with the view's key as the service decrypts it.
+        Dim laKey() As Byte = Encoding.UTF8.GetBytes("0123456789abcdef0123456789abcdef")
+        Dim laPlain() As Byte = Encoding.UTF8.GetBytes("{""Status"":""000""}")
+        Dim lcAnswer As String
+        Using loAes As New System.Security.Cryptography.RijndaelManaged With {.Key = laKey, .IV = New Byte(15) {}}
+            lcAnswer = Convert.ToBase64String(loAes.CreateEncryptor().TransformFinalBlock(laPlain, 0, laPlain.Length))
+        End Using
+        Using loCdsl As New OutsideHost("http://127.0.0.1:8735/", lcAnswer)
+            moHost.Channel("CCMADMIN", "Ccm12345").AutoCDSLdispin("1200000000000001")
+            Dim lcRequest As String = ""
+            Assert.True(loCdsl.Requests.TryDequeue(lcRequest))
+            Assert.StartsWith("POST /cdsl/dis multipart/form-data", lcRequest)
+        End Using
+        Assert.Equal("Y", FirstRow("SELECT dis_flag FROM cdslond.beneficiary_account WHERE dept_code = 101")(0).ToString())
+    End Sub
 End Class

@@ -24,16 +24,26 @@ Public Class ServiceSettingsTests
         Return CInt(poService.ExecuteScalar("SELECT count(*) FROM pg_stat_activity WHERE datname = current_database()", BranchConnString))
     End Function
 
+    ''' <summary>Calls the SMS page as a sender does (its gateway is not listening).</summary>
+    Private Shared Sub SmsPage()
+        Using loWeb As New WebClient()
+            loWeb.DownloadString("http://127.0.0.1:8733/emailsms.aspx?MODE=SMS&MOBILENO=9876543210&MESSAGE=Hello&DEVICE_NAME=SESSIONS")
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TwoHundredLoginsLeaveTheSessionCountWhereItStarted()
         Dim loService As IDataService = moHost.Channel("CCMADMIN", "Ccm12345")
         Dim lcMessage As String = ""
         Assert.True(loService.CCMLogin(lcMessage), lcMessage)
+        ' the pages' logins keep a pool of idle sessions, which the first call fills
+        SmsPage()
         Dim lnStart As Integer = Sessions(loService)
         For i As Integer = 1 To 200
             Assert.True(loService.CCMLogin(lcMessage), lcMessage)
             Assert.Equal("1", loService.ExecuteScalar("SELECT 1", BranchConnString))
             Assert.Equal("True", loService.OpenConnection(BranchConnString))
+            If i Mod 10 = 0 Then SmsPage()
         Next
         Assert.Equal(lnStart, Sessions(loService))
     End Sub
@@ -44,13 +54,5 @@ Public Class ServiceSettingsTests
         Dim lcAnswer As String = moHost.Channel("CCMADMIN", "Ccm12345").Downloadcdslresponse("12000000", "response.txt")
         Assert.NotNull(lcAnswer)
         Assert.DoesNotContain("ORA-01017", lcAnswer)
-    End Sub
-
-    <Fact>
-    Public Sub AutoCdslDisPinConnectsWithItsSettings()
-        ' encryptUsername and encryptPassword are read with the service's Decrypt, usertype as it stands.
-        Dim lcAnswer As String = moHost.Channel("CCMADMIN", "Ccm12345").AutoCDSLdispin("1200000000000001")
-        Assert.DoesNotContain("ORA-01017", If(lcAnswer, ""))
-        Assert.DoesNotContain("Invalid Data", If(lcAnswer, ""))
     End Sub
 End Class
