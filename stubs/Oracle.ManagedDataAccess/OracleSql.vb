@@ -1,6 +1,6 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
-' project's SQL needs: ":name" binds, sequence.NEXTVAL/CURRVAL, SYSDATE, ROWNUM, database links
+' project's SQL needs: ":name" binds, "(+)" outer joins, sequence.NEXTVAL/CURRVAL, SYSDATE, ROWNUM, database links
 ' (table@link names a table of this database) and the names of packaged procedures. String
 ' literals, quoted names and comments are left as they are.
 Imports System.Text
@@ -18,6 +18,19 @@ Namespace Oracle.ManagedDataAccess.Client
             (New Regex("(?<=[\w$#""])@[A-Za-z_][\w$#]*"), "")}
         Private ReadOnly RownumLimit As New Regex("(?<![\w.])ROWNUM\s*(<=|<|=)\s*(\d+)", RegexOptions.IgnoreCase)
         Private ReadOnly Rownum As New Regex("(?<![\w.])ROWNUM\b", RegexOptions.IgnoreCase)
+        Private ReadOnly OuterJoinMark As String = ChrW(3)
+        Private ReadOnly OuterMark As New Regex("\(\s*\+\s*\)")
+        Private ReadOnly MarkedColumn As New Regex("([A-Za-z_][\w$#]*)\s*\.\s*[A-Za-z_][\w$#]*\s*" & ChrW(3))
+        Private ReadOnly Qualifier As New Regex("([A-Za-z_][\w$#]*)\s*\.\s*[A-Za-z_]")
+        Private ReadOnly SetOperator As New Regex("\b(UNION(\s+ALL)?|INTERSECT|MINUS)\b", RegexOptions.IgnoreCase)
+        Private ReadOnly FromWord As New Regex("\bFROM\b", RegexOptions.IgnoreCase)
+        Private ReadOnly WhereWord As New Regex("\bWHERE\b", RegexOptions.IgnoreCase)
+        Private ReadOnly WhereEnd As New Regex("\b(GROUP\s+BY|ORDER\s+BY|HAVING|CONNECT\s+BY|START\s+WITH|FOR\s+UPDATE)\b", RegexOptions.IgnoreCase)
+        Private ReadOnly JoinWord As New Regex("\bJOIN\b", RegexOptions.IgnoreCase)
+        Private ReadOnly OrWord As New Regex("\bOR\b", RegexOptions.IgnoreCase)
+        Private ReadOnly AndWord As New Regex("\bAND\b", RegexOptions.IgnoreCase)
+        Private ReadOnly BetweenWord As New Regex("\bBETWEEN\b", RegexOptions.IgnoreCase)
+        Private ReadOnly Comma As New Regex(",")
 
         ''' <summary>
         ''' A procedure name as PostgreSQL holds it: owner.package.procedure becomes package.procedure
@@ -60,6 +73,7 @@ Namespace Oracle.ManagedDataAccess.Client
         Function Translate(sql As String, bindTo As Func(Of String, Integer, String)) As String
             Dim literals As New List(Of String)
             Dim code = Mask(If(sql, ""), literals)
+            code = OuterJoins(code)
             For Each rw In Rewrites
                 code = rw.Pattern.Replace(code, rw.Replacement)
             Next
@@ -70,6 +84,133 @@ Namespace Oracle.ManagedDataAccess.Client
                                           Return bindTo(m.Groups(1).Value, position - 1)
                                       End Function)
             Return Masked.Replace(code, Function(m) literals(CInt(m.Groups(1).Value)))
+        End Function
+
+        ''' <summary>
+        ''' Oracle's outer joins in PostgreSQL's form: in each query (and subquery) whose WHERE names columns of a table
+        ''' with "(+)", that table leaves the comma list of FROM and is LEFT JOINed ON those conditions; the other
+        ''' tables are CROSS JOINed, so every ON can name any of them. A query it can't take apart keeps its "(+)".
+        ''' </summary>
+        Private Function OuterJoins(code As String) As String
+            If Not OuterMark.IsMatch(code) Then Return code
+            Return JoinLevel(OuterMark.Replace(code, OuterJoinMark)).Replace(OuterJoinMark, "(+)")
+        End Function
+
+        ''' <summary>The groups in parentheses first (innermost first), then the queries of this level.</summary>
+        Private Function JoinLevel(code As String) As String
+            Dim sb As New StringBuilder()
+            Dim i As Integer = 0
+            While i < code.Length
+                If code(i) = "("c Then
+                    Dim depth As Integer = 0, j As Integer = i
+                    Do
+                        If code(j) = "("c Then depth += 1
+                        If code(j) = ")"c Then depth -= 1
+                        j += 1
+                    Loop While depth > 0 AndAlso j < code.Length
+                    Dim inner = code.Substring(i + 1, Math.Max(0, j - i - 2))
+                    sb.Append("("c).Append(JoinLevel(inner)).Append(If(depth = 0, ")", ""))
+                    i = j
+                Else
+                    sb.Append(code(i))
+                    i += 1
+                End If
+            End While
+            code = sb.ToString()
+            Dim blocks = TopLevel(code, SetOperator)
+            If blocks.Count = 0 Then Return JoinQuery(code)
+            Dim result As New StringBuilder()
+            Dim start As Integer = 0
+            For Each m In blocks
+                result.Append(JoinQuery(code.Substring(start, m.Index - start))).Append(m.Value)
+                start = m.Index + m.Length
+            Next
+            Return result.Append(JoinQuery(code.Substring(start))).ToString()
+        End Function
+
+        ''' <summary>One query of a level: FROM a, b WHERE a.x = b.y(+) becomes FROM a LEFT JOIN b ON a.x = b.y.</summary>
+        Private Function JoinQuery(query As String) As String
+            If Not query.Contains(OuterJoinMark) Then Return query
+            Dim from = TopLevel(query, FromWord).FirstOrDefault()
+            If from Is Nothing Then Return query
+            Dim where = TopLevel(query, WhereWord).FirstOrDefault(Function(m) m.Index > from.Index)
+            If where Is Nothing Then Return query
+            Dim tail = TopLevel(query, WhereEnd).FirstOrDefault(Function(m) m.Index > where.Index)
+            Dim whereEndsAt = If(tail Is Nothing, query.Length, tail.Index)
+            Dim fromList = query.Substring(from.Index + from.Length, where.Index - from.Index - from.Length)
+            Dim conditions = query.Substring(where.Index + where.Length, whereEndsAt - where.Index - where.Length)
+            If TopLevel(fromList, JoinWord).Count > 0 OrElse TopLevel(conditions, OrWord).Count > 0 Then Return query
+            Dim items = SplitTopLevel(fromList, Comma).Select(Function(t) t.Trim()).ToList()
+            Dim aliases = items.Select(Function(t) TableAlias(t)).ToList()
+            Dim ons As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
+            Dim rest As New List(Of String)
+            For Each condition In Conjuncts(conditions)
+                If Not condition.Contains(OuterJoinMark) Then rest.Add(condition.Trim()) : Continue For
+                Dim marked = MarkedColumn.Match(condition)
+                If Not marked.Success Then Return query
+                Dim optionalAlias = marked.Groups(1).Value
+                If Not aliases.Contains(optionalAlias, StringComparer.OrdinalIgnoreCase) Then Return query
+                If Not ons.ContainsKey(optionalAlias) Then ons(optionalAlias) = New List(Of String)
+                ons(optionalAlias).Add(condition.Replace(OuterJoinMark, "").Trim())
+            Next
+            Dim required = Enumerable.Range(0, items.Count).Where(Function(k) Not ons.ContainsKey(aliases(k))).ToList()
+            If required.Count = 0 Then Return query
+            Dim joined As New StringBuilder(String.Join(" CROSS JOIN ", required.Select(Function(k) items(k))))
+            Dim done As New HashSet(Of String)(required.Select(Function(k) aliases(k)), StringComparer.OrdinalIgnoreCase)
+            Dim pending = Enumerable.Range(0, items.Count).Where(Function(k) ons.ContainsKey(aliases(k))).ToList()
+            While pending.Count > 0
+                ' a table whose conditions name only tables already joined goes first
+                Dim ready = pending.Where(Function(p) ons(aliases(p)).All(Function(c) Qualifier.Matches(c).Cast(Of Match)().
+                    All(Function(q) done.Contains(q.Groups(1).Value) OrElse String.Equals(q.Groups(1).Value, aliases(p), StringComparison.OrdinalIgnoreCase) OrElse
+                        Not aliases.Contains(q.Groups(1).Value, StringComparer.OrdinalIgnoreCase))))
+                Dim k = If(ready.Any(), ready.First(), pending(0))
+                joined.Append(" LEFT JOIN ").Append(items(k)).Append(" ON ").Append(String.Join(" AND ", ons(aliases(k))))
+                done.Add(aliases(k))
+                pending.Remove(k)
+            End While
+            Return query.Substring(0, from.Index + from.Length) & " " & joined.ToString() & " " & where.Value & " " &
+                If(rest.Count = 0, "1 = 1", String.Join(" AND ", rest)) & " " & query.Substring(whereEndsAt)
+        End Function
+
+        ''' <summary>The name a FROM item is known by: its alias, else its table name without the owner.</summary>
+        Private Function TableAlias(item As String) As String
+            Dim tokens = item.Split({" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+            If tokens.Length >= 2 Then Return tokens(tokens.Length - 1)
+            Return item.Substring(item.LastIndexOf("."c) + 1)
+        End Function
+
+        ''' <summary>The conditions joined by AND at the top level (the AND of a BETWEEN stays with it).</summary>
+        Private Function Conjuncts(conditions As String) As List(Of String)
+            Dim parts = SplitTopLevel(conditions, AndWord)
+            Dim result As New List(Of String)
+            For Each part In parts
+                If result.Count > 0 AndAlso TopLevel(result(result.Count - 1), BetweenWord).Count > TopLevel(result(result.Count - 1), AndWord).Count Then
+                    result(result.Count - 1) &= " AND " & part
+                Else
+                    result.Add(part)
+                End If
+            Next
+            Return result
+        End Function
+
+        ''' <summary>The matches of pattern outside parentheses.</summary>
+        Private Function TopLevel(code As String, pattern As Regex) As List(Of Match)
+            Dim depth(code.Length) As Integer
+            For i = 0 To code.Length - 1
+                depth(i + 1) = depth(i) + If(code(i) = "("c, 1, If(code(i) = ")"c, -1, 0))
+            Next
+            Return pattern.Matches(code).Cast(Of Match)().Where(Function(m) depth(m.Index) = 0).ToList()
+        End Function
+
+        Private Function SplitTopLevel(code As String, separator As Regex) As List(Of String)
+            Dim parts As New List(Of String)
+            Dim start As Integer = 0
+            For Each m In TopLevel(code, separator)
+                parts.Add(code.Substring(start, m.Index - start))
+                start = m.Index + m.Length
+            Next
+            parts.Add(code.Substring(start))
+            Return parts
         End Function
 
         ''' <summary>Replaces string literals, quoted names and comments by numbered marks.</summary>
