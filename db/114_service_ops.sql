@@ -92,3 +92,27 @@ LANGUAGE plpgsql AS $$
 BEGIN
   CALL zensatro.aracc(p_result, p_status, p_modify);
 END $$;
+
+-- SendEkycEmail (Ekycmail.aspx): the e-KYC service requests uploaded from outside, the document file they were
+-- generated into, and where the acknowledgement goes (the card's result addresses, the mail server's sender).
+CREATE TABLE zensatro.ccm_sr_ekyc (
+  sr_ref_no varchar(30), upload_date date, upload_user varchar(30), upload_branch varchar(20), channel varchar(20)
+);
+CREATE TABLE zensatro.cust_svc_req_t (
+  sr_ref_no varchar(30), id_value_1 varchar(30), creation_user_id varchar(30), creation_date date, creation_branch_code varchar(20)
+);
+CREATE TABLE zensatro.ccm_sr_ekyc_document_t (sr_ref_no varchar(30), content_category varchar(30));
+CREATE TABLE zensatro.ccm_sr_doc_generation_t (sr_ref_no varchar(30), file_path varchar(500));
+CREATE TABLE zensatro.ccm_sr_card_var_config_t (
+  result_to_email varchar(200), result_cc_email varchar(200), card_expiry_date date
+);
+CREATE TABLE zensatro.ccm_server_master_t (
+  smtp_username varchar(100), smtp_password varchar(100), smtp_server varchar(100), smtp_port numeric,
+  smtp_ssl_setting varchar(1), from_email varchar(200)
+);
+INSERT INTO zensatro.ccm_sr_ekyc VALUES ('SR0001', DATE '2026-12-01', 'CCMADMIN', 'HO', 'WEB');
+INSERT INTO zensatro.cust_svc_req_t VALUES ('SR0001', '1200000000000001', 'CCMADMIN', DATE '2026-12-01', 'HO');
+INSERT INTO zensatro.ccm_sr_ekyc_document_t VALUES ('SR0001', 'External');
+INSERT INTO zensatro.ccm_sr_doc_generation_t VALUES ('SR0001', '/ekyc/EKYC20261201.xml');
+INSERT INTO zensatro.ccm_sr_card_var_config_t VALUES ('ekyc@localhost', '', NULL);
+INSERT INTO zensatro.ccm_server_master_t VALUES ('', '', '127.0.0.1', 25, 'N', 'ccm@localhost');

@@ -37,9 +37,10 @@ Public Module CCMServiceHost
             ' One DataService per call, as basicHttpBinding (no session) gives under IIS: each call reads its caller's token.
             loService.Description.Behaviors.Find(Of ServiceBehaviorAttribute)().InstanceContextMode = InstanceContextMode.PerCall
             loService.Open()
-            ' The site's upload folder, as the IIS site had it, and the folder mail is dropped in.
+            ' The site's upload folder, as the IIS site had it, the folder mail is dropped in and the e-KYC acknowledgements' folder.
             Directory.CreateDirectory(CCMService.Utility.DownloadPath)
             Directory.CreateDirectory(CType(ConfigurationManager.GetSection("system.net/mailSettings/smtp"), SmtpSection).SpecifiedPickupDirectory.PickupDirectoryLocation)
+            Directory.CreateDirectory(ConfigurationManager.AppSettings("EKYCexternal"))
             Dim loListener As New HttpListener()
             loListener.Prefixes.Add(pcBase)
             loListener.Start()

@@ -81,7 +81,7 @@ Partial Public Class DataService
             ' WriteXml overwrites any earlier acknowledgement file with the same name.
             dt.WriteXml(lcfullpath)
             sql = ""
-            sql += "   select DISTINCT V.RESULT_TO_EMAIL `EMAIL`, V.RESULT_CC_EMAIL `CC`,R.SMTP_USERNAME,R.SMTP_PASSWORD,R.SMTP_SERVER,R.SMTP_PORT,R.SMTP_SSL_SETTING,R.From_Email, " & crlf &
+            sql += "   select DISTINCT V.RESULT_TO_EMAIL ""EMAIL"", V.RESULT_CC_EMAIL ""CC"",R.SMTP_USERNAME,R.SMTP_PASSWORD,R.SMTP_SERVER,R.SMTP_PORT,R.SMTP_SSL_SETTING,R.From_Email, " & crlf &
                    "  V.CARD_EXPIRY_DATE " & crlf
             ' ON 1=1 is a cross join that pairs every card config row with every server row. Only
             ' row 0 is read.

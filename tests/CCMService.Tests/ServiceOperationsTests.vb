@@ -146,6 +146,16 @@ Partial Public Class DataServiceTests
     End Sub
 
     <Fact>
+    Public Sub EkycMailPageMailsTheAcknowledgementOfTheUploadedRequests()
+        ' The file named by SUBSCRIBER_NO generated request SR0001 (db/114); the acknowledgement goes to the card's address.
+        Page("Ekycmail.aspx?SUBSCRIBER_NO=EKYC20261201.xml&EMAIL=customer@localhost")
+        Dim lcMail As String = Directory.GetFiles("/tmp/ccm/mail", "*.eml").Select(Function(f) File.ReadAllText(f)).Last(Function(m) m.Contains("EKYC20261201.xml"))
+        Assert.Contains("To: ekyc@localhost", lcMail)
+        Assert.Contains("Subject: Updated E-KYC Records", lcMail)
+        Assert.Contains("ACK_EKYC20261201.xml", lcMail)
+    End Sub
+
+    <Fact>
     Public Sub EmailUpdatePageTakesTheSubscribersNewAddress()
         Assert.Contains("Update Sucessfully", Page("EmailUpdate.aspx?SubscriberNo=1&Email=customer@localhost"))
         Assert.Equal("customer@localhost", FirstRow("SELECT free_text7 FROM subscribers WHERE subscriber_no = '1'")(0).ToString())
