@@ -52,19 +52,6 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub mnuChgPassword_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuChgPassword.ItemClick
-        If Not Checkrole("changepassword", "") Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        ' Cleared just before the form is shown, so the password form does not start with the flag
-        ' still True from an earlier step.
-        pPasswordExpired = False
-        FrmChangePswd.MdiParent = Me
-        FrmChangePswd.Show()
-        mnuChgPassword.Enabled = False
-    End Sub
-
     Private Sub mnubractivation_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnubractivation.ItemClick
         ' Same effect as the Not Checkrole form used in the other handlers: a refused role exits
         ' before any form opens or any item is disabled.

@@ -42,6 +42,19 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuChgPassword_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuChgPassword.ItemClick
+        If Not Checkrole("changepassword", "") Then
+            Exit Sub
+        End If
+        MainformDisplay()
+        ' Cleared just before the form is shown, so the password form does not start with the flag
+        ' still True from an earlier step.
+        pPasswordExpired = False
+        FrmChangePswd.MdiParent = Me
+        FrmChangePswd.Show()
+        mnuChgPassword.Enabled = False
+    End Sub
+
     Private Sub mnusubproduct_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnusubproduct.ItemClick
         MainformDisplay()
         FrmSubProductMaster.MdiParent = Me

@@ -111,21 +111,6 @@ Partial Public Class frmMenu
         lfrm.Show()
     End Sub
 
-    Private Sub mnuErrorLog_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuErrorLog.ItemClick
-        Dim lsrole As String = "ErrorLog"
-        Dim lsmenu As String = ""
-        Dim llret As Boolean
-        ' An empty menu caption is passed here.
-        llret = Checkrole(lsrole, lsmenu)
-        If llret = False Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        frmErrorLog.MdiParent = Me
-        frmErrorLog.Show()
-        mnuErrorLog.Enabled = False
-    End Sub
-
     Private Sub mnuFormtrackerfordispatch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerfordispatch.ItemClick
 
         MainformDisplay()
