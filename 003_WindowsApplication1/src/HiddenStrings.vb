@@ -58,5 +58,17 @@ Namespace Global
         Public Function DecodeString(ByVal n As Integer) As String
             Return StringTable.GetString(n)
         End Function
+        Public Function AT(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function LRS(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function getRes(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function DisplayMessage(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
     End Module
 End Namespace

@@ -30,9 +30,6 @@ Partial Public Class frmDisplayConScripBrok
             FindIndex(sqlwhere, retValues(0), True, False)
         End If
     End Sub
-    Public Sub frmAdd() Implements IZensatroOperation.frmAdd
-    End Sub
-
     Public Sub frmDelete() Implements IZensatroOperation.frmDelete
         delConScripBrok()
     End Sub

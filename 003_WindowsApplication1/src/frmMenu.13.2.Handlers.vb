@@ -424,13 +424,6 @@ Partial Public Class frmMenu
     ''' <summary>
     ''' The method name does not match the item. The Handles clause binds it to mnuldBulkBrokUpdate.
     ''' </summary>
-    Private Sub mnuldclbrokchangefile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBulkBrokUpdate.ItemClick
-        MainformDisplay()
-        frmLDBulkBrokUpdate.MdiParent = Me
-        frmLDBulkBrokUpdate.Show()
-        mnuldBulkBrokUpdate.Enabled = False
-    End Sub
-
     Private Sub mnuLdFiiIcXlsFieldMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdFiiIcXlsFieldMaster.ItemClick
         MainformDisplay()
         FrmLdFiiIcXlsFieldMaster.MdiParent = Me

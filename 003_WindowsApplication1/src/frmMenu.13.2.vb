@@ -22,4 +22,11 @@ Partial Public Class frmMenu
         mnuTradingMemberDetails.Enabled = False
     End Sub
 
+    Private Sub mnuldclbrokchangefile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBulkBrokUpdate.ItemClick
+        MainformDisplay()
+        frmLDBulkBrokUpdate.MdiParent = Me
+        frmLDBulkBrokUpdate.Show()
+        mnuldBulkBrokUpdate.Enabled = False
+    End Sub
+
 End Class

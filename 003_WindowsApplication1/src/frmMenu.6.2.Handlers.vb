@@ -89,14 +89,6 @@ Partial Public Class frmMenu
         mnuutitaxsubstatus.Enabled = False
     End Sub
 
-    Private Sub mnuutisubbrok_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuutisubbrok.ItemClick
-        MainformDisplay()
-        frmUtisubbrokerMast.MdiParent = Me
-        frmUtisubbrokerMast.Show()
-        mnuutisubbrok.Enabled = False
-
-    End Sub
-
     Private Sub mnuSendFranking_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuSendFranking.ItemClick
         If Not Checkrole("SendFranking", "") Then Exit Sub
         ' This is set only after the role check passes and before the franking form opens, so a

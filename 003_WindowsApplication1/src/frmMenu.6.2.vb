@@ -49,4 +49,12 @@ Partial Public Class frmMenu
         mnusubproduct.Enabled = False
     End Sub
 
+    Private Sub mnuutisubbrok_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuutisubbrok.ItemClick
+        MainformDisplay()
+        frmUtisubbrokerMast.MdiParent = Me
+        frmUtisubbrokerMast.Show()
+        mnuutisubbrok.Enabled = False
+
+    End Sub
+
 End Class

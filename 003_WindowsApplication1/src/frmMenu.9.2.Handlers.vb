@@ -207,15 +207,6 @@ Partial Public Class frmMenu
         mnuclscripbrok.Enabled = False
     End Sub
 
-    Private Sub mnuConScripBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuConScripBrok.ItemClick
-        MainformDisplay()
-        ' Only the slab-verify flag is cleared here; mbCalledFromClient keeps its current value.
-        mbCalledFrombrokslabverify = False
-        frmDisplayConScripBrok.MdiParent = Me
-        frmDisplayConScripBrok.Show()
-        mnuConScripBrok.Enabled = False
-    End Sub
-
     Private Sub mnuldBankModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBankModification.ItemClick
         MainformDisplay()
         frmBankDetailMaster.MdiParent = Me

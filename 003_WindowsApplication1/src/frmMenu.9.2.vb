@@ -190,4 +190,13 @@ Partial Public Class frmMenu
         mnucarryBrok.Enabled = False
     End Sub
 
+    Private Sub mnuConScripBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuConScripBrok.ItemClick
+        MainformDisplay()
+        ' Only the slab-verify flag is cleared here; mbCalledFromClient keeps its current value.
+        mbCalledFrombrokslabverify = False
+        frmDisplayConScripBrok.MdiParent = Me
+        frmDisplayConScripBrok.Show()
+        mnuConScripBrok.Enabled = False
+    End Sub
+
 End Class

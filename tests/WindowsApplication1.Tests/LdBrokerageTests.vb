@@ -25,6 +25,8 @@ Public Class LdBrokerageTests
     <Theory>
     <InlineData("mnuProductschememaster", "frmProductSchemeMaster")>
     <InlineData("mnucarryBrok", "frmDisplayCarrybrok")>
+    <InlineData("mnuConScripBrok", "frmDisplayConScripBrok")>
+    <InlineData("mnuutisubbrok", "frmUtisubbrokerMast")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
