@@ -42,3 +42,11 @@ CREATE OR REPLACE FUNCTION zensatro.sys_context(namespace varchar, parameter var
 LANGUAGE sql STABLE AS $$
   SELECT CASE lower(parameter) WHEN 'ip_address' THEN host(inet_client_addr()) WHEN 'session_user' THEN upper(session_user) END
 $$;
+
+-- Sub-Broker master (frmUtisubbrokerMast): the code and name, saved by its procedure as db/120's code masters are.
+CREATE TABLE IF NOT EXISTS zensatro.tblutisubbrokermast (nsubbrokercode numeric PRIMARY KEY, csubbrokername varchar(100));
+CREATE PROCEDURE zensatro.sp_utisubbrokermast(OUT oresult varchar, IN iuact varchar, IN insubbrokercode numeric, IN icsubbrokername varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_code_master('tblutisubbrokermast', 'nsubbrokercode', 'csubbrokername', iuact, insubbrokercode, icsubbrokername);
+END $$;
