@@ -51,7 +51,7 @@ Public Class FrmLdNarrationmaster
     Private Sub LoadFormData()
 
         Try
-            mnuBarAutomate.mnuParentFrm = WindowsApplication1.FrmLdMain.mnuLDNarrationMaster
+            mnuBarAutomate.mnuParentFrm = WindowsApplication1.frmMenu.mnuLDNarrationMaster
             moCcmValidation = New clsValidate
             InitForm()
             FillDNFillDisplay()

@@ -60,3 +60,49 @@ Namespace Global
         End Function
     End Module
 End Namespace
+
+Namespace Global
+    ' The account group master's role names and help topics, read by offset from the hidden table.
+    Public NotInheritable Class ChZennorio
+        Public Shared ReadOnly Property ChZENNORIO1483 As String
+            Get
+                Return StringTable.GetString(1483)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO1484 As String
+            Get
+                Return StringTable.GetString(1484)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO1485 As String
+            Get
+                Return StringTable.GetString(1485)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO1486 As String
+            Get
+                Return StringTable.GetString(1486)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO2160 As String
+            Get
+                Return StringTable.GetString(2160)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO12102 As String
+            Get
+                Return StringTable.GetString(12102)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO21120 As String
+            Get
+                Return StringTable.GetString(21120)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO21121 As String
+            Get
+                Return StringTable.GetString(21121)
+            End Get
+        End Property
+    End Class
+End Namespace

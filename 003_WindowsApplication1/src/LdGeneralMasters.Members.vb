@@ -42,3 +42,299 @@ Partial Public Class FrmLdTradingMemberMaster
     Private components As System.ComponentModel.IContainer
     Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
 End Class
+
+' The region master hands its firm lookup to frmLDRegionmaster_Helper through this.
+Public Interface IFirmExistence
+    ReadOnly Property GetFirmExistence() As FirmExistence
+End Interface
+
+' The L&D masters that came from another program (region, narration, account group, ...) name this
+' program's helpers under that program's names; each name here hands on to ours.
+Public Module LdGeneralMastersGlobals
+    ' The connection object that the TORVEDOR query builders take first (each screen's own name for it).
+    Public gstrPartyCode As New TORVEDOR.clsconnection
+    Public mConn As TORVEDOR.clsconnection = gstrPartyCode
+    Public gcDatabase As TORVEDOR.clsconnection = gstrPartyCode
+    ' The builders' last argument (gcksinsql): "0" as their default.
+    Public gstrNCFL As String = "0"
+    Public mCnStr As String = "0"
+    Public mcDatabase As String = "0"
+
+    ' The help texts of a screen's controls (ControlInfo), under each screen's name for it.
+    Public Sub AssignDefaultFont(Of CtrlInf_o)(ByVal pForm As Object)
+        ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+    End Sub
+    Public Sub InitBaseForm(Of CtrlInf_o)(ByVal pForm As Object)
+        ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+    End Sub
+    Public Sub SetOperationRole(Of CtrlInf_o)(ByVal pForm As Object)
+        ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+    End Sub
+
+    ' A cell's value, DBNull as the type's empty value (CheckForNull).
+    Public Function GetValueFromDRV(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+
+    ' Errors and messages (CatchOperations, ZensatroShowMessage).
+    Public Sub MessageHandler(ByVal ex As Exception, Optional ByVal frm As Object = Nothing)
+        CatchOperations(ex, frm)
+    End Sub
+    Public Sub HandleException(ByVal ex As Exception, Optional ByVal frm As Object = Nothing)
+        CatchOperations(ex, frm)
+    End Sub
+    Public Function ShowMessageBox(ByVal pcMsg As String, Optional ByVal pcCaption As String = Nothing, Optional ByVal poButtons As MessageBoxButtons = MessageBoxButtons.OK,
+                                   Optional ByVal poIcon As MessageBoxIcon = MessageBoxIcon.Information, Optional ByVal pFrm As DevExpress.XtraEditors.XtraForm = Nothing) As DialogResult
+        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+    Public Function ShowMessage(ByVal pcMsg As String, Optional ByVal pcCaption As String = Nothing, Optional ByVal poButtons As MessageBoxButtons = MessageBoxButtons.OK,
+                                Optional ByVal poIcon As MessageBoxIcon = MessageBoxIcon.Information, Optional ByVal pFrm As DevExpress.XtraEditors.XtraForm = Nothing) As DialogResult
+        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+    Public Function MsgBoxWithUserName(ByVal pcMsg As String, Optional ByVal pcCaption As String = Nothing, Optional ByVal poButtons As MessageBoxButtons = MessageBoxButtons.OK,
+                                       Optional ByVal poIcon As MessageBoxIcon = MessageBoxIcon.Information, Optional ByVal pFrm As DevExpress.XtraEditors.XtraForm = Nothing) As DialogResult
+        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+
+    ' A grid's look (SetGridFeatures).
+    Public Sub SetGridViewDefaults(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        SetGridFeatures(grv)
+    End Sub
+
+    ' The first value of a query, as text; an empty result gives an empty string.
+    Public Function ExecSqlScalar(ByVal pcSql As String, Optional ByVal pcKsinSql As String = "0") As String
+        Dim lcErr As String = ""
+        Dim ldt As DataTable = LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), lcErr)
+        If ldt Is Nothing OrElse ldt.Rows.Count = 0 Then Return String.Empty
+        Return Convert.ToString(ldt.Rows(0)(0))
+    End Function
+
+    ' A stored procedure with the program's "name¥direction¥type¥value" parameters (LD_ExecProcedure);
+    ' the other program's user, password and connection names are this program's login.
+    Public Function ExecProcedure(ByVal pcProcName As String, ByVal paParams As ArrayList, ByVal pcUser As String, ByVal pcPassword As String,
+                                  ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String
+        Return LD_ExecProcedure(pcProcName, paParams, pcUser, pcPassword, pcDataString, pnCalledFrom)
+    End Function
+    Public ReadOnly Property gcProcDatabase As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Public ReadOnly Property gcProcUser As String
+        Get
+            Return gcUserPass
+        End Get
+    End Property
+    Public ReadOnly Property gaProcOptions As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+
+    ' The application's name (the account group's edit role) and help file.
+    Public ReadOnly Property appName As String
+        Get
+            Return Application.ProductName
+        End Get
+    End Property
+    Public gchelpfilename As String = "\help.chm"
+
+    ' The connection the region master closes when it is done (the builders' connection).
+    Public ReadOnly Property gcConn As Oracle.ManagedDataAccess.Client.OracleConnection
+        Get
+            Return gstrPartyCode.gcConn
+        End Get
+    End Property
+
+    ' The narration master's save: the operation first, then "NAME=value" fields, handed to the procedure
+    ' that pcProcName names; the reply is the procedure's result text.
+    Public gstrCCMGlobalSchemaName As String = "ZENSATRO"
+    Public conConnectionStringFetchedFromServiceReference As String = ""
+    Public gblnEncryptSqlExec() As Boolean = {False}
+    Public Function CRFn_Execute_SQL_Queries(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcSchema As String, ByVal pcConnection As String,
+                                             ByVal pbEncrypt As Boolean, ByVal pnCalledFrom As Long) As String
+        Dim laParams As New ArrayList From {"oresult¥O¥C¥"}
+        For Each lcField As String In paFields
+            laParams.Add("i" & lcField.Split("="c)(0).ToLower() & "¥I¥C¥" & lcField.Substring(lcField.IndexOf("="c) + 1))
+        Next
+        Return LD_ExecProcedure(pcSchema & "." & pcProcName, laParams, gcUserId, gcUserPass, gcDataString(0), pnCalledFrom)
+    End Function
+
+    ' The journal transfer's payroll data: its queries (encrypted with their salt when ConfigDB is
+    ' "oracle"), its procedure call, and the folders its files pass through.
+    Public ConfigDB As String = "oracle"
+    Public SqlSalt As String = ""
+    Public ReadOnly Property ConnServer As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Public ReadOnly Property ConnDatabase As String
+        Get
+            Return gcUserPass
+        End Get
+    End Property
+    Public ReadOnly Property ConnParams As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Public ReadOnly Property UserCode As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Public filers As String = IO.Path.GetTempPath()
+    Public filersSource As String = IO.Path.GetTempPath()
+    Public Function FetchData(ByVal pcSql As String, ByVal pcConfigDB As String) As DataTable
+        Dim lcErr As String = ""
+        Return GetDataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), lcErr, pcConfigDB)
+    End Function
+    ' Whether the file that the transfer wrote stands in its folder.
+    Public Function FileCopy(ByVal pcFolder As String, ByVal pcFileName As String) As Boolean
+        Return IO.File.Exists(IO.Path.Combine(pcFolder, pcFileName))
+    End Function
+    Public Function CallService(ByVal pcProcName As String, ByVal paParams As ArrayList, ByVal pcUser As String, ByVal pcPassword As String,
+                                ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String
+        Return LD_ExecProcedure(pcProcName, paParams, pcUser, pcPassword, pcDataString, pnCalledFrom)
+    End Function
+    Public Function getDirectories(ByVal pcFolder As String, ByVal pcExtension As String, ByVal pcPrefix As String) As ArrayList
+        Dim laFiles As New ArrayList
+        For Each lcFile As String In IO.Directory.GetFiles(filersSource & pcFolder, pcPrefix & "*" & pcExtension)
+            laFiles.Add(IO.Path.GetFileName(lcFile))
+        Next
+        Return laFiles
+    End Function
+    Public Sub CopyFileToPath(ByVal pcSource As String, ByVal pcTarget As String)
+        IO.File.Copy(pcSource, pcTarget, True)
+    End Sub
+    Public Sub RemoveFile(ByVal pcPath As String)
+        IO.File.Delete(pcPath)
+    End Sub
+    Public Sub TransferFile(ByVal pcFolder As String, ByVal pcFileName As String)
+        IO.File.Copy(IO.Path.Combine(filers, pcFileName), IO.Path.Combine(pcFolder, pcFileName), True)
+    End Sub
+    ' Closes the windows that the active screen opened.
+    Public Sub CloseChildWindow()
+        Dim loActive As Form = My.Forms.frmMenu.ActiveMdiChild
+        If loActive Is Nothing Then Return
+        For Each loOwned As Form In loActive.OwnedForms
+            loOwned.Close()
+        Next
+    End Sub
+
+    ' Browse and search return "firm,code" (FrmCommonBrowse) and "firm¥code" (frmCommonSearch).
+    Public Const cBrowse As String = "Browse "
+    Public Const ccDeli As String = ","
+    Public Const ccdot As String = "¥"
+End Module
+
+' The toolbar modes that mCucat holds: add and edit.
+Public NotInheritable Class cFirTimUse
+    Public Const Add As String = "I"
+    Public Const EditData As String = "U"
+End Class
+
+' Cell values without DBNull (CheckForNull), under the narration master's name.
+Public Module ClsLdCommFunc
+    Public Function ReplaceSpecialChar(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+End Module
+
+Partial Module generalmodule
+    ' A query's rows (LD_DataTable); the builders' gcksinsql flag changes nothing here.
+    Public Function GetDataTable(ByVal lcSql As String, ByVal pcKsinSql As String) As DataTable
+        Dim lcErr As String = ""
+        Return LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcErr)
+    End Function
+    ' The journal transfer's query: decrypted with its key when it came encrypted for Oracle, its salt cut off.
+    Public Function GetDataTable(ByVal pcSql As String, ByVal pcUser As String, ByVal pcPassword As String, ByVal pcDataString As String,
+                                 ByRef pcError As String, ByVal pcConfigDB As String) As DataTable
+        If pcConfigDB = "oracle" Then
+            pcSql = Split(CCMService.Common.CommonCryptoEngine.DecryptSql(pcSql, "SQL_ENCRYPTION_KEY"), "payroll")(0)
+        End If
+        Return LD_DataTable(pcSql, pcUser, pcPassword, pcDataString, pcError)
+    End Function
+End Module
+
+Partial Public Class FrmDpBase
+    ' The navigator fill with the builders' gcksinsql flag (FrmDpBase.vb's form of it).
+    Public Overloads Sub FillDNFillDisplay(ByVal lcSql As String, ByVal colaray() As String, ByRef lcChkFirmCombo As DevExpress.XtraEditors.CheckedComboBoxEdit, ByVal gcKSINSQL As String)
+        FillDNFillDisplay(lcSql, colaray, lcChkFirmCombo)
+    End Sub
+    ' The firm list of a screen whose firm grid stands alone.
+    Public Sub FillFirmDetails(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        FillFirmDetails(CObj(Me).chkCboEditFirmNo, Nothing)
+    End Sub
+End Class
+
+' The clear flag of the toolbar's key event, under the names the L&D masters read it by.
+Partial Public Class CcmKeyEventArgs
+    Public ReadOnly Property Ctrl3 As Boolean
+        Get
+            Return mbClearYes
+        End Get
+    End Property
+    Public ReadOnly Property PlCheck As Boolean
+        Get
+            Return mbClearYes
+        End Get
+    End Property
+End Class
+
+Partial Public Class frmLDAccGroupMaster
+    Private moLdcommFunc As New LDcommonFunctions
+End Class
+
+' The L&D menu that a screen's toolbar re-enables when it closes (frmMenu).
+Public NotInheritable Class CcmMenu
+    Public NotInheritable Class ParentForms
+        Public Shared ReadOnly Property LdForms As frmMenu
+            Get
+                Return My.Forms.frmMenu
+            End Get
+        End Property
+    End Class
+End Class
+
+Partial Public Class UCMenuBar
+    ' The menu form that holds the screen's menu item, and the builders' connection the screen disposes of.
+    Public ReadOnly Property mnuBarParentForm As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
+    Public ReadOnly Property gcConn As Oracle.ManagedDataAccess.Client.OracleConnection
+        Get
+            Return gstrPartyCode.gcConn
+        End Get
+    End Property
+End Class
+
+Partial Public Class LDcommonFunctions
+    Public Sub LD_ShowException(ByVal ex As Exception, Optional ByVal frm As Object = Nothing)
+        CatchOperations(ex, frm)
+    End Sub
+    Public Function LD_IsNull(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Public Function LD_ReadSqlExec(ByVal pcSql As String, Optional ByVal pcKsinSql As String = "0") As DataTable
+        Return GetDataTable(pcSql, pcKsinSql)
+    End Function
+    ' The firm grid's columns are captioned by their field names.
+    Public Sub LD_SetActualName(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        For Each loCol As DevExpress.XtraGrid.Columns.GridColumn In grv.Columns
+            loCol.Caption = loCol.FieldName
+        Next
+    End Sub
+End Class
+
+' DataTable.AsDataView: Mono's System.Data.DataSetExtensions throws PlatformNotSupportedException for it, so the
+' screens' lookups bind a plain DataView of the table instead, which is what the call gives on .NET.
+Public Module DataTableViews
+    <System.Runtime.CompilerServices.Extension()>
+    Public Function AsDataView(ByVal table As DataTable) As DataView
+        Return New DataView(table)
+    End Function
+End Module

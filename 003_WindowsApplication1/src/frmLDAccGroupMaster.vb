@@ -558,8 +558,8 @@ Public Class frmLDAccGroupMaster
         End If
     End Sub
 
-    Public Function GetOperationRole() As CCM.Services.CCMRole Implements IOperationRole.GetOperationRole
-        Return New CCM.Services.CCMRole(ChZennorio.ChZENNORIO1485, appName, ChZennorio.ChZENNORIO1486, sender:=Me)
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
+        Return New CCMRole(ChZennorio.ChZENNORIO1485, appName, ChZennorio.ChZENNORIO1486, Me)
     End Function
 
 #Region "IZensatroOperation"

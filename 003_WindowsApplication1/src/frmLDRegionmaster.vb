@@ -6,7 +6,7 @@ Imports TORVEDOR
 
 Public Class frmLDRegionmaster
     Inherits FrmLdBase
-    Implements IOperationRole, IZensatroOperation, IFirmExistence
+    Implements IOperationRole, IZensatroOperation, IFirmExistence, IChangeDepository
 
     Private moDs As TORVEDOR.clsLdmasterdetails = New clsLdmasterdetails
 
@@ -638,10 +638,10 @@ Public Class frmLDRegionmaster
         frmBrowse = Nothing
     End Sub
 
-    Public Sub AssignRequiredDp() Implements IZensatroOperation.AssignRequiredDp
+    Public Sub AssignRequiredDp() Implements IChangeDepository.AssignRequiredDp
     End Sub
 
-    Public Sub ChangeCurrentDp() Implements IZensatroOperation.ChangeCurrentDp
+    Public Sub ChangeCurrentDp() Implements IChangeDepository.ChangeCurrentDp
         ' Changing the depository repeats the full initialisation, which creates a new helper and
         ' a new FirmExistence.
         InitialiseHelperObject()
@@ -659,7 +659,7 @@ Public Class frmLDRegionmaster
         Dim lbValid As Boolean = DoValidateOnZoneCode()
     End Sub
 
-    Private Sub leZoneCode_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles leZoneCode.Properties.MouseWheel
+    Private Sub leZoneCode_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles leZoneCode.MouseWheel
         ' While the popup is open the wheel scrolls the list. Otherwise it would change the zone,
         ' so it is blocked until a firm is selected.
         If leZoneCode.IsPopupOpen Then Exit Sub

@@ -72,13 +72,6 @@ Partial Public Class frmMenu
         mnuexchangecreation.Enabled = False
     End Sub
 
-    Private Sub mnuAccountGroup_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAccountGroup.ItemClick
-        Call MainformDisplay()
-        frmLDAccGroupMaster.MdiParent = Me
-        frmLDAccGroupMaster.Show()
-        mnuAccountGroup.Enabled = False
-    End Sub
-
     Private Sub mnubooktypesetup_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubooktypesetup.ItemClick
         Call MainformDisplay()
         FrmLdBookTypeSetup.MdiParent = Me
@@ -407,22 +400,6 @@ Partial Public Class frmMenu
             mnuLDAutomateEmail.Enabled = False
         End If
 
-    End Sub
-
-    Private Sub mnuLDNarrationMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDNarrationMaster.ItemClick
-        Dim lcmenuname As String = "LdNarration"
-        Dim lcformName As String = "LD Narration"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            FrmLdNarrationmaster.MdiParent = Me
-            FrmLdNarrationmaster.Show()
-            mnuLDNarrationMaster.Enabled = False
-        End If
     End Sub
 
     Private Sub mnuldrelation_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldrelation.ItemClick

@@ -211,4 +211,27 @@ Partial Public Class frmMenu
         Return lstBack
     End Function
 
+    Private Sub mnuAccountGroup_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAccountGroup.ItemClick
+        Call MainformDisplay()
+        frmLDAccGroupMaster.MdiParent = Me
+        frmLDAccGroupMaster.Show()
+        mnuAccountGroup.Enabled = False
+    End Sub
+
+    Private Sub mnuLDNarrationMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDNarrationMaster.ItemClick
+        Dim lcmenuname As String = "LdNarration"
+        Dim lcformName As String = "LD Narration"
+        Dim lcview As Boolean
+
+        lcview = CheckRole(lcmenuname, lcformName)
+        If lcview = False Then
+            Exit Sub
+        Else
+            Call MainformDisplay()
+            FrmLdNarrationmaster.MdiParent = Me
+            FrmLdNarrationmaster.Show()
+            mnuLDNarrationMaster.Enabled = False
+        End If
+    End Sub
+
 End Class

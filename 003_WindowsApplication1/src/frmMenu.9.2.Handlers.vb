@@ -77,17 +77,6 @@ Partial Public Class frmMenu
         frm.Show()
     End Sub
 
-    Private Sub mnujrgJVTransfer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnujrgJVTransfer.ItemClick
-
-        ' These screens use the shared default form instance. The menu item is disabled after
-        ' Show, so the same instance is not shown again while it is open.
-        MainformDisplay()
-        frmLDJVTransfer.MdiParent = Me
-        frmLDJVTransfer.Show()
-        mnujrgJVTransfer.Enabled = False
-
-    End Sub
-
     Private Sub mnuEditClCode_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEditClCode.ItemClick
         Dim lsrolle As String = "EDITCLIENTCODE"
         Dim lsmenu As String = "Edit Client Code"
@@ -240,14 +229,6 @@ Partial Public Class frmMenu
         frmCDSLCharges.MdiParent = Me
         frmCDSLCharges.Show()
         mnuCDSLCharges.Enabled = False
-    End Sub
-
-    Private Sub mnuldregion_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldregion.ItemClick
-        MainformDisplay()
-
-        frmLDRegionmaster.MdiParent = Me
-        frmLDRegionmaster.Show()
-        mnuldregion.Enabled = False
     End Sub
 
     Private Sub mnuldteamleader_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldteamleader.ItemClick

@@ -190,4 +190,23 @@ Partial Public Class frmMenu
         mnucarryBrok.Enabled = False
     End Sub
 
+    Private Sub mnujrgJVTransfer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnujrgJVTransfer.ItemClick
+
+        ' These screens use the shared default form instance. The menu item is disabled after
+        ' Show, so the same instance is not shown again while it is open.
+        MainformDisplay()
+        frmLDJVTransfer.MdiParent = Me
+        frmLDJVTransfer.Show()
+        mnujrgJVTransfer.Enabled = False
+
+    End Sub
+
+    Private Sub mnuldregion_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldregion.ItemClick
+        MainformDisplay()
+
+        frmLDRegionmaster.MdiParent = Me
+        frmLDRegionmaster.Show()
+        mnuldregion.Enabled = False
+    End Sub
+
 End Class

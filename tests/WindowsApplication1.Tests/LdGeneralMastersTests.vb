@@ -30,6 +30,10 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuldDepositoryMast", "frmLDDepositoryMaster")>
     <InlineData("mnuldfamily", "frmLDfamilymaster")>
     <InlineData("mnuTradingMemberDetails", "FrmLdTradingMemberMaster")>
+    <InlineData("mnuldregion", "frmLDRegionmaster")>
+    <InlineData("mnuLDNarrationMaster", "FrmLdNarrationmaster")>
+    <InlineData("mnujrgJVTransfer", "frmLDJVTransfer")>
+    <InlineData("mnuAccountGroup", "frmLDAccGroupMaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Try
