@@ -223,6 +223,80 @@ Public Module LdGeneralMastersGlobals
         Next
     End Sub
 
+    ' The product master's connection, flag and schema names (the builders' connection and "0"); its user.
+    Public gsLdSchema As TORVEDOR.clsconnection = gstrPartyCode
+    Public gsThroughSoftKey As String = "0"
+    Public ReadOnly Property gsUsrCode As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Public gscHelpFile As String = "\help.chm"
+    Public gscFirmHelpFile As String = "\help.chm"
+    Public gcsHelpPath As String = "\help.chm"
+    Public gcTab As String = vbTab
+    Public ReadOnly Property mnuMain As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
+    Public Sub ShowMsgAndErrLog(ByVal ex As Exception, Optional ByVal frm As Object = Nothing)
+        CatchOperations(ex, frm)
+    End Sub
+    Public Function ShowMsgBox(ByVal pcMsg As String, Optional ByVal pcCaption As String = Nothing, Optional ByVal poButtons As MessageBoxButtons = MessageBoxButtons.OK,
+                               Optional ByVal poIcon As MessageBoxIcon = MessageBoxIcon.Information, Optional ByVal pFrm As DevExpress.XtraEditors.XtraForm = Nothing) As DialogResult
+        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+    Public Function NullToValue(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Public Function FillDTDispRecord(ByVal pcSql As String, Optional ByVal pcKsinSql As String = "0") As DataTable
+        Return GetDataTable(pcSql, pcKsinSql)
+    End Function
+    ' The product master's save ("@name=value" fields) hands on to the procedure it names.
+    Public moCCMTran As New LdProcedureCall
+    Public gscLdCmd As String = ""
+    Public goLDCon As String = ""
+    Public ReadOnly Property gsDbInfo As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+
+    ' The team leader master's names: its connection and flag, year, save call and help file.
+    Public gConn As TORVEDOR.clsconnection = gstrPartyCode
+    Public APPFCL As String = "N"
+    Public RNDQRY As String = ""
+    Public ReadOnly Property GnFromYear As String
+        Get
+            Return gcFinancialyear
+        End Get
+    End Property
+    Public gcsEditbrowse As String = "U"
+    Public gcsDeletebrowse As String = "D"
+    Public LdCommFunc As New LdProcedureCall
+    Public Function CheckDBNull(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Public Sub FormatGrid(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        SetGridFeatures(grv)
+    End Sub
+    Public Sub TooTipperdeveloper(Of CtrlInf_o)(ByVal pForm As Object)
+        ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+    End Sub
+
+    ' The bank master's procedure parameters ("name¥I¥C¥value") and search field list ("caption§column¥...").
+    Public Const gc_TAB As String = "¥"
+    Public Const gc_CHAR As String = "C"
+    Public Const gc_NUM As String = "N"
+    Public Const gc_FldDelim As String = "¥"
+    Public Const gc_FldDelim2 As String = "§"
+    Public ReadOnly Property pcDefaultfirm As String
+        Get
+            Return gcdefaultfirm
+        End Get
+    End Property
+
     ' Browse and search return "firm,code" (FrmCommonBrowse) and "firm¥code" (frmCommonSearch).
     Public Const cBrowse As String = "Browse "
     Public Const ccDeli As String = ","
@@ -266,6 +340,9 @@ Partial Public Class FrmDpBase
     ' The firm list of a screen whose firm grid stands alone.
     Public Sub FillFirmDetails(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
         FillFirmDetails(CObj(Me).chkCboEditFirmNo, Nothing)
+    End Sub
+    Public Sub SetFirmsForChkCbo(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        FillFirmDetails(grv)
     End Sub
 End Class
 
@@ -338,3 +415,80 @@ Public Module DataTableViews
         Return New DataView(table)
     End Function
 End Module
+
+' A save through a stored procedure whose fields come as "@name=value" or "name?value": each becomes an input
+' parameter of LD_ExecProcedure (the first "name?" with no value is the result), and the procedure's text is
+' the answer.
+Public Class LdProcedureCall
+    Public Function execute_SP(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcCommand As String, ByVal pcConnection As String,
+                               ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String
+        Dim laParams As New ArrayList From {"oresult¥O¥C¥"}
+        For Each lcField As String In paFields
+            Dim lnAt As Integer = lcField.IndexOf("="c)
+            laParams.Add(lcField.Substring(1, lnAt - 1) & "¥I¥C¥" & lcField.Substring(lnAt + 1))
+        Next
+        Return LD_ExecProcedure(pcProcName, laParams, gcUserId, gcUserPass, pcDataString, pnCalledFrom)
+    End Function
+    Public Function _CallSaveEntity(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcUser As String, ByVal pcPassword As String,
+                                    ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String
+        Dim laParams As New ArrayList
+        For Each lcField As String In paFields
+            Dim lnAt As Integer = lcField.IndexOf("?"c)
+            Dim lcValue As String = lcField.Substring(lnAt + 1)
+            laParams.Add(lcField.Substring(0, lnAt) & IIf(laParams.Count = 0 AndAlso lcValue = "", "¥O¥C¥", "¥I¥C¥").ToString() & lcValue)
+        Next
+        Return LD_ExecProcedure(pcProcName, laParams, pcUser, pcPassword, pcDataString, pnCalledFrom)
+    End Function
+End Class
+
+Namespace Global.CCMService
+    ' The product master's help texts (ControlInfo), under its name for them.
+    Public NotInheritable Class ccmOperator
+        Public Shared Sub SetOperator(Of CtrlInf_o)(ByVal pForm As Object)
+            WindowsApplication1.ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+        End Sub
+    End Class
+End Namespace
+
+' Help topics of the product and team leader masters' F1 keys (their help file is not here).
+Partial Public Class frmLdProductmaster
+    Private Const ProductFirmNo As String = "ProductFirmNo"
+    Private Const ProductCodeNo As String = "ProductCodeNo"
+    Private Const ProductDesc As String = "ProductDesc"
+    Private Const ProductType As String = "ProductType"
+    Private Const ProductSuffix As String = "ProductSuffix"
+    Private Const ProductSegment As String = "ProductSegment"
+    Private Const ProductProfiling As String = "ProductProfiling"
+    Private Const ProductAsianSuffix As String = "ProductAsianSuffix"
+    Private Const ProductPickPad As String = "ProductPickPad"
+    Private Const ProductFrontEndProdCode As String = "ProductFrontEndProdCode"
+End Class
+
+Partial Public Class frmLdTeamleader
+    ' The user, password and connection its save call is given (this program's login).
+    Private ReadOnly Property ParameterType As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Private ReadOnly Property ParameterDirection As String
+        Get
+            Return gcUserPass
+        End Get
+    End Property
+    Private ReadOnly Property ParameterSize As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private Const CvChkCboEditFirmNo As String = "CvChkCboEditFirmNo"
+    Private Const CvCtxtTeamLeaderCode As String = "CvCtxtTeamLeaderCode"
+    Private Const CVCtxtTeamLeaderName As String = "CVCtxtTeamLeaderName"
+    Private Const CvCtxtAdd1 As String = "CvCtxtAdd1"
+    Private Const CvCtxtAdd2 As String = "CvCtxtAdd2"
+    Private Const CvCtxtAdd3 As String = "CvCtxtAdd3"
+    Private Const CvCtxtCity As String = "CvCtxtCity"
+    Private Const CvntxtPinCode As String = "CvntxtPinCode"
+    Private Const CvCtxtCountry As String = "CvCtxtCountry"
+    Private Const CvCtxtState As String = "CvCtxtState"
+End Class

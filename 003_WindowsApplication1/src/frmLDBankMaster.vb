@@ -16,7 +16,6 @@ Imports DevExpress.XtraBars.ToolbarForm
 
 #End Region
 
-<Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmLDBankMaster : Inherits FrmLdBase : Implements IZensatroOperation, IOperationRole
 
     ''' <summary>

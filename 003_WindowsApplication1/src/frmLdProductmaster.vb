@@ -120,7 +120,7 @@ Partial Public Class frmLdProductmaster
     End Sub
     Private Sub frmLdProductmaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Windows.Forms.Keys.F1 Then
-            Help.ShowHelp(Me, Application.StartupPath & gscHelpFile, HelpNavigator.TopicId, LDProductMaster)
+            Help.ShowHelp(Me, Application.StartupPath & gscHelpFile, HelpNavigator.TopicId, "LDProductMaster")
         End If
     End Sub
 

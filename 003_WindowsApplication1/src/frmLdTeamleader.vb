@@ -136,7 +136,7 @@ Public Class frmLdTeamleader
     ''' <remarks></remarks>
     Private Sub InitializeScreen()
 
-        Me.mnuBarAutomate.mnuParentFrm = CCMDPBase.ToolbarListing.mnuToolBar.mnuToolBar.mnuldteamleader
+        Me.mnuBarAutomate.mnuParentFrm = frmMenu.mnuldteamleader
         ' City, state and country are read and written through moLocationTrio, not through the
         ' designer fields. It must exist before InitiateMinMaxLengthCity and DisplayRecord run.
         moLocationTrio = New LocationTrio(LayCtrlSubGroup, layitemCity, layitemState, layitemCountry, CCMDPBase.Depository.LD, Nothing)
@@ -636,9 +636,9 @@ Public Class frmLdTeamleader
 
 #Region "Get Operation Role"
 
-    Public Function GetOperationRole() As CCMService.Authentication.CCMRole Implements IOperationRole.GetOperationRole
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         ' Permissions for this screen are tied to LDTeamleaderMaster under this role name.
-        Return New CCMService.Authentication.CCMRole(ParentTable:="LDTeamleaderMaster", ChildTable:="LDTeamleaderMaster", Name:="TEAMLEADER MASTER DETAIL SCREEN", OperationControl:=Me)
+        Return New CCMRole("LDTeamleaderMaster", "LDTeamleaderMaster", "TEAMLEADER MASTER DETAIL SCREEN", Me)
     End Function
 
 #End Region

@@ -168,14 +168,6 @@ Partial Public Class frmMenu
         mnuTerminalBrok.Enabled = False
     End Sub
 
-    Private Sub mnuldproduct_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldproduct.ItemClick
-        MainformDisplay()
-        frmLdProductmaster.MdiParent = Me
-        frmLdProductmaster.Show()
-        mnuldproduct.Enabled = False
-
-    End Sub
-
     Private Sub mnukraexportincdslformat_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnukraexportincdslformat.ItemClick
         Try
             ' Only firm codes in this list get the export. Any other code falls through the Select

@@ -27,4 +27,12 @@ Partial Public Class frmMenu
         mnuldfamily.Enabled = False
     End Sub
 
+    Private Sub mnuldproduct_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldproduct.ItemClick
+        MainformDisplay()
+        frmLdProductmaster.MdiParent = Me
+        frmLdProductmaster.Show()
+        mnuldproduct.Enabled = False
+
+    End Sub
+
 End Class

@@ -231,28 +231,11 @@ Partial Public Class frmMenu
         mnuCDSLCharges.Enabled = False
     End Sub
 
-    Private Sub mnuldteamleader_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldteamleader.ItemClick
-
-        MainformDisplay()
-        frmLdTeamleader.MdiParent = Me
-        frmLdTeamleader.Show()
-        mnuldteamleader.Enabled = False
-    End Sub
-
     Private Sub mnulddealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddealer.ItemClick
         MainformDisplay()
         frmLDDealermaster.MdiParent = Me
         frmLDDealermaster.Show()
         mnulddealer.Enabled = False
-    End Sub
-
-    Private Sub mnuldbankmaster_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbankmaster.ItemClick
-
-        MainformDisplay()
-        frmLDBankMaster.MdiParent = Me
-        frmLDBankMaster.Show()
-        mnuldbankmaster.Enabled = False
-
     End Sub
 
     Private Sub mnuldbranchmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbranchmaster.ItemClick

@@ -209,4 +209,21 @@ Partial Public Class frmMenu
         mnuldregion.Enabled = False
     End Sub
 
+    Private Sub mnuldteamleader_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldteamleader.ItemClick
+
+        MainformDisplay()
+        frmLdTeamleader.MdiParent = Me
+        frmLdTeamleader.Show()
+        mnuldteamleader.Enabled = False
+    End Sub
+
+    Private Sub mnuldbankmaster_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbankmaster.ItemClick
+
+        MainformDisplay()
+        frmLDBankMaster.MdiParent = Me
+        frmLDBankMaster.Show()
+        mnuldbankmaster.Enabled = False
+
+    End Sub
+
 End Class

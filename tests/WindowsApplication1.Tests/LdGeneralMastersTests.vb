@@ -34,6 +34,9 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuLDNarrationMaster", "FrmLdNarrationmaster")>
     <InlineData("mnujrgJVTransfer", "frmLDJVTransfer")>
     <InlineData("mnuAccountGroup", "frmLDAccGroupMaster")>
+    <InlineData("mnuldproduct", "frmLdProductmaster")>
+    <InlineData("mnuldteamleader", "frmLdTeamleader")>
+    <InlineData("mnuldbankmaster", "frmLDBankMaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Try
