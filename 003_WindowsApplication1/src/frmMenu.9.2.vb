@@ -214,4 +214,40 @@ Partial Public Class frmMenu
         mnuConScripBrok.Enabled = False
     End Sub
 
+    Private Sub mnujrgJVTransfer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnujrgJVTransfer.ItemClick
+
+        ' These screens use the shared default form instance. The menu item is disabled after
+        ' Show, so the same instance is not shown again while it is open.
+        MainformDisplay()
+        frmLDJVTransfer.MdiParent = Me
+        frmLDJVTransfer.Show()
+        mnujrgJVTransfer.Enabled = False
+
+    End Sub
+
+    Private Sub mnuldregion_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldregion.ItemClick
+        MainformDisplay()
+
+        frmLDRegionmaster.MdiParent = Me
+        frmLDRegionmaster.Show()
+        mnuldregion.Enabled = False
+    End Sub
+
+    Private Sub mnuldteamleader_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldteamleader.ItemClick
+
+        MainformDisplay()
+        frmLdTeamleader.MdiParent = Me
+        frmLdTeamleader.Show()
+        mnuldteamleader.Enabled = False
+    End Sub
+
+    Private Sub mnuldbankmaster_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbankmaster.ItemClick
+
+        MainformDisplay()
+        frmLDBankMaster.MdiParent = Me
+        frmLDBankMaster.Show()
+        mnuldbankmaster.Enabled = False
+
+    End Sub
+
 End Class
