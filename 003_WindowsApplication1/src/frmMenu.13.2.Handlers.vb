@@ -344,20 +344,6 @@ Partial Public Class frmMenu
         mnuldNbfcPoaslipmast.Enabled = False
     End Sub
 
-    Private Sub mnuLDRiskProfileMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDRiskProfileMaster.ItemClick
-        MainformDisplay()
-        frmLDRiskProfileMast.MdiParent = Me
-        frmLDRiskProfileMast.Show()
-        mnuLDRiskProfileMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuldPrefixNumbermast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldPrefixNumbermast.ItemClick
-        MainformDisplay()
-        frmLDPrefixMast.MdiParent = Me
-        frmLDPrefixMast.Show()
-        mnuldPrefixNumbermast.Enabled = False
-    End Sub
-
     Private Sub mnuAMLMasterProfile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAMLMasterProfile.ItemClick
         MainformDisplay()
         FrmLDAMLMasterProfile.MdiParent = Me
@@ -372,13 +358,6 @@ Partial Public Class frmMenu
         mnuLDISINMaster.Enabled = False
     End Sub
 
-    Private Sub mnuLDcustodianmast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDcustodianmast.ItemClick
-        MainformDisplay()
-        frmLDCustodianMaster.MdiParent = Me
-        frmLDCustodianMaster.Show()
-        mnuLDcustodianmast.Enabled = False
-    End Sub
-
     Private Sub mnuLdPoaCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdPoaCategoryMaster.ItemClick
         MainformDisplay()
         FrmLdPOACategory.MdiParent = Me
@@ -391,13 +370,6 @@ Partial Public Class frmMenu
         FrmLDEmployerMaster.MdiParent = Me
         FrmLDEmployerMaster.Show()
         mnuLdEmployerMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuLdCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdCategoryMaster.ItemClick
-        MainformDisplay()
-        FrmLDCategoryMaster.MdiParent = Me
-        FrmLDCategoryMaster.Show()
-        mnuLdCategoryMaster.Enabled = False
     End Sub
 
     Private Sub mnuNeatTerminalRegistration_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNeatTerminalRegistration.ItemClick
@@ -436,13 +408,6 @@ Partial Public Class frmMenu
         FrmLdFiiIcXlsFieldMaster.MdiParent = Me
         FrmLdFiiIcXlsFieldMaster.Show()
         mnuLdFiiIcXlsFieldMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuLdChequeBookMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdChequeBookMaster.ItemClick
-        MainformDisplay()
-        FrmLDChequeBookMast.MdiParent = Me
-        FrmLDChequeBookMast.Show()
-        mnuLdChequeBookMaster.Enabled = False
     End Sub
 
     Private Sub mnuSlipBookDetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSlipBookDetails.ItemClick

@@ -22,4 +22,39 @@ Partial Public Class frmMenu
         mnuTradingMemberDetails.Enabled = False
     End Sub
 
+    Private Sub mnuLDRiskProfileMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDRiskProfileMaster.ItemClick
+        MainformDisplay()
+        frmLDRiskProfileMast.MdiParent = Me
+        frmLDRiskProfileMast.Show()
+        mnuLDRiskProfileMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuldPrefixNumbermast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldPrefixNumbermast.ItemClick
+        MainformDisplay()
+        frmLDPrefixMast.MdiParent = Me
+        frmLDPrefixMast.Show()
+        mnuldPrefixNumbermast.Enabled = False
+    End Sub
+
+    Private Sub mnuLDcustodianmast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDcustodianmast.ItemClick
+        MainformDisplay()
+        frmLDCustodianMaster.MdiParent = Me
+        frmLDCustodianMaster.Show()
+        mnuLDcustodianmast.Enabled = False
+    End Sub
+
+    Private Sub mnuLdCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdCategoryMaster.ItemClick
+        MainformDisplay()
+        FrmLDCategoryMaster.MdiParent = Me
+        FrmLDCategoryMaster.Show()
+        mnuLdCategoryMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuLdChequeBookMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdChequeBookMaster.ItemClick
+        MainformDisplay()
+        FrmLDChequeBookMast.MdiParent = Me
+        FrmLDChequeBookMast.Show()
+        mnuLdChequeBookMaster.Enabled = False
+    End Sub
+
 End Class

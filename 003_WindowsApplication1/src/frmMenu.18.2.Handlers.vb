@@ -286,13 +286,6 @@ Partial Public Class frmMenu
         mnuCommDetailsMod.Enabled = False
     End Sub
 
-    Private Sub mnuCommoditymaster_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCommoditymaster.ItemClick
-        frmCommoditymaster.MdiParent = Me
-        frmCommoditymaster.Show()
-        mnuCommoditymaster.Enabled = False
-
-    End Sub
-
     Private Sub mnuPANReconimport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuPANReconimport.ItemClick
 
         Const cModule As String = "PANRECONCILIATION"

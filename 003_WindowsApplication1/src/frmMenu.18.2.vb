@@ -25,4 +25,11 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+    Private Sub mnuCommoditymaster_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCommoditymaster.ItemClick
+        frmCommoditymaster.MdiParent = Me
+        frmCommoditymaster.Show()
+        mnuCommoditymaster.Enabled = False
+
+    End Sub
+
 End Class

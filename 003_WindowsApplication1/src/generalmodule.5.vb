@@ -195,7 +195,7 @@ Partial Module generalmodule
     ''' This returns True when the role code is not in the lookup table at all. It returns False
     ''' when the role is missing or an error occurs.
     ''' </summary>
-    Public Function Checkrole(ByRef lcRole As String, ByRef lctext As String) As Boolean
+    Public Function Checkrole(ByRef lcRole As String, Optional ByRef lctext As String = "") As Boolean
 
         Try
             Dim lcWarning As String = ""
