@@ -2,7 +2,6 @@ Option Compare Text
 
 Imports System.IO.StringWriter
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmLdFiiIcXlsFieldMaster
     Inherits FrmLdBase
     Implements IZensatroOperation, IOperationRole

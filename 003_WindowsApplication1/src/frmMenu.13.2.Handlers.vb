@@ -344,13 +344,6 @@ Partial Public Class frmMenu
         mnuldNbfcPoaslipmast.Enabled = False
     End Sub
 
-    Private Sub mnuAMLMasterProfile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAMLMasterProfile.ItemClick
-        MainformDisplay()
-        FrmLDAMLMasterProfile.MdiParent = Me
-        FrmLDAMLMasterProfile.Show()
-        mnuAMLMasterProfile.Enabled = False
-    End Sub
-
     Private Sub mnuLDISINMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDISINMaster.ItemClick
         MainformDisplay()
         FrmLDISINMaster.MdiParent = Me
@@ -403,13 +396,6 @@ Partial Public Class frmMenu
         mnuldBulkBrokUpdate.Enabled = False
     End Sub
 
-    Private Sub mnuLdFiiIcXlsFieldMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdFiiIcXlsFieldMaster.ItemClick
-        MainformDisplay()
-        FrmLdFiiIcXlsFieldMaster.MdiParent = Me
-        FrmLdFiiIcXlsFieldMaster.Show()
-        mnuLdFiiIcXlsFieldMaster.Enabled = False
-    End Sub
-
     Private Sub mnuSlipBookDetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSlipBookDetails.ItemClick
         MainformDisplay()
         FrmLDSlipBookDetails.MdiParent = Me
@@ -422,13 +408,6 @@ Partial Public Class frmMenu
         FrmLDProspectiveClientMaster.MdiParent = Me
         FrmLDProspectiveClientMaster.Show()
         mnuProspectiveClientMast.Enabled = False
-    End Sub
-
-    Private Sub mnuOpeningBalance_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOpeningBalance.ItemClick
-        MainformDisplay()
-        FrmLDOpeningBalance.MdiParent = Me
-        FrmLDOpeningBalance.Show()
-        mnuOpeningBalance.Enabled = False
     End Sub
 
 End Class

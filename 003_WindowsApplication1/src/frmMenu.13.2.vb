@@ -57,4 +57,25 @@ Partial Public Class frmMenu
         mnuLdChequeBookMaster.Enabled = False
     End Sub
 
+    Private Sub mnuAMLMasterProfile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAMLMasterProfile.ItemClick
+        MainformDisplay()
+        FrmLDAMLMasterProfile.MdiParent = Me
+        FrmLDAMLMasterProfile.Show()
+        mnuAMLMasterProfile.Enabled = False
+    End Sub
+
+    Private Sub mnuLdFiiIcXlsFieldMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdFiiIcXlsFieldMaster.ItemClick
+        MainformDisplay()
+        FrmLdFiiIcXlsFieldMaster.MdiParent = Me
+        FrmLdFiiIcXlsFieldMaster.Show()
+        mnuLdFiiIcXlsFieldMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuOpeningBalance_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOpeningBalance.ItemClick
+        MainformDisplay()
+        FrmLDOpeningBalance.MdiParent = Me
+        FrmLDOpeningBalance.Show()
+        mnuOpeningBalance.Enabled = False
+    End Sub
+
 End Class

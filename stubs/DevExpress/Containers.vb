@@ -821,6 +821,8 @@ Namespace DevExpress.XtraTab
         End Sub
         ''' <summary>When a middle click on a tab header fires; the stand-in's tabs take no middle clicks, so it is only held.</summary>
         Public Property TabMiddleClickFiringMode As TabMiddleClickFiringMode
+        ''' <summary>Whether the tab headers stretch over the control's width; the stand-in's headers keep their size, so it is only held.</summary>
+        Public Property HeaderAutoFill As DefaultBoolean
     End Class
 
     Public Enum TabMiddleClickFiringMode
