@@ -20,13 +20,7 @@ Module LdBrokerageMembers
     Friend Function ChkNullValue(Of T)(value As Object) As T
         Return CheckNull(Of T)(value)
     End Function
-    Friend Function NullToValue(Of T)(value As Object) As T
-        Return CheckNull(Of T)(value)
-    End Function
     Friend Function getCheckedData(Of T)(value As Object) As T
-        Return CheckNull(Of T)(value)
-    End Function
-    Friend Function CheckDBNull(Of T)(value As Object) As T
         Return CheckNull(Of T)(value)
     End Function
     Friend Function nvlVal(Of T)(value As Object) As T
@@ -40,12 +34,6 @@ Module LdBrokerageMembers
         CatchOperations(ex, frm)
     End Sub
 
-    Friend Function ShowMessage(pcMsg As String, pcCaption As String, poButtons As MessageBoxButtons, poIcon As Object, pFrm As XtraForm) As DialogResult
-        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, CType(poIcon, MessageBoxIcon), pFrm)
-    End Function
-    Friend Function ShowMessageBox(pcMsg As String, pcCaption As String, poButtons As MessageBoxButtons, poIcon As Object, pFrm As XtraForm) As DialogResult
-        Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
-    End Function
     Friend Function LDMsgBox(pcMsg As String, pcCaption As String, poButtons As MessageBoxButtons, poIcon As Object, pFrm As XtraForm) As DialogResult
         Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
     End Function

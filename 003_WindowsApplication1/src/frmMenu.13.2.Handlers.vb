@@ -344,39 +344,11 @@ Partial Public Class frmMenu
         mnuldNbfcPoaslipmast.Enabled = False
     End Sub
 
-    Private Sub mnuLDRiskProfileMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDRiskProfileMaster.ItemClick
-        MainformDisplay()
-        frmLDRiskProfileMast.MdiParent = Me
-        frmLDRiskProfileMast.Show()
-        mnuLDRiskProfileMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuldPrefixNumbermast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldPrefixNumbermast.ItemClick
-        MainformDisplay()
-        frmLDPrefixMast.MdiParent = Me
-        frmLDPrefixMast.Show()
-        mnuldPrefixNumbermast.Enabled = False
-    End Sub
-
-    Private Sub mnuAMLMasterProfile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAMLMasterProfile.ItemClick
-        MainformDisplay()
-        FrmLDAMLMasterProfile.MdiParent = Me
-        FrmLDAMLMasterProfile.Show()
-        mnuAMLMasterProfile.Enabled = False
-    End Sub
-
     Private Sub mnuLDISINMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDISINMaster.ItemClick
         MainformDisplay()
         FrmLDISINMaster.MdiParent = Me
         FrmLDISINMaster.Show()
         mnuLDISINMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuLDcustodianmast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDcustodianmast.ItemClick
-        MainformDisplay()
-        frmLDCustodianMaster.MdiParent = Me
-        frmLDCustodianMaster.Show()
-        mnuLDcustodianmast.Enabled = False
     End Sub
 
     Private Sub mnuLdPoaCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdPoaCategoryMaster.ItemClick
@@ -391,13 +363,6 @@ Partial Public Class frmMenu
         FrmLDEmployerMaster.MdiParent = Me
         FrmLDEmployerMaster.Show()
         mnuLdEmployerMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuLdCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdCategoryMaster.ItemClick
-        MainformDisplay()
-        FrmLDCategoryMaster.MdiParent = Me
-        FrmLDCategoryMaster.Show()
-        mnuLdCategoryMaster.Enabled = False
     End Sub
 
     Private Sub mnuNeatTerminalRegistration_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNeatTerminalRegistration.ItemClick
@@ -421,23 +386,6 @@ Partial Public Class frmMenu
         mnuLDPledgeeMast.Enabled = False
     End Sub
 
-    ''' <summary>
-    ''' The method name does not match the item. The Handles clause binds it to mnuldBulkBrokUpdate.
-    ''' </summary>
-    Private Sub mnuLdFiiIcXlsFieldMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdFiiIcXlsFieldMaster.ItemClick
-        MainformDisplay()
-        FrmLdFiiIcXlsFieldMaster.MdiParent = Me
-        FrmLdFiiIcXlsFieldMaster.Show()
-        mnuLdFiiIcXlsFieldMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuLdChequeBookMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdChequeBookMaster.ItemClick
-        MainformDisplay()
-        FrmLDChequeBookMast.MdiParent = Me
-        FrmLDChequeBookMast.Show()
-        mnuLdChequeBookMaster.Enabled = False
-    End Sub
-
     Private Sub mnuSlipBookDetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSlipBookDetails.ItemClick
         MainformDisplay()
         FrmLDSlipBookDetails.MdiParent = Me
@@ -450,13 +398,6 @@ Partial Public Class frmMenu
         FrmLDProspectiveClientMaster.MdiParent = Me
         FrmLDProspectiveClientMaster.Show()
         mnuProspectiveClientMast.Enabled = False
-    End Sub
-
-    Private Sub mnuOpeningBalance_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOpeningBalance.ItemClick
-        MainformDisplay()
-        FrmLDOpeningBalance.MdiParent = Me
-        FrmLDOpeningBalance.Show()
-        mnuOpeningBalance.Enabled = False
     End Sub
 
 End Class
