@@ -60,12 +60,12 @@ Partial Public Class FrmLDGCTCLTerminalMast
             mcUsrSign = ""
             ' Each firm's "Select" starts at 0, so the grid opens with every firm unchecked.
             mcQryStr = "select 0 as ""Select"",Firm.cuserfirmcode as ""FirmNumber"" ,firm.cfirmname as ""Firm"" from tblfirmcreation@cmldlink Firm"
-            moAllFirm = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString.Item(0), mcUsrSign)
+            moAllFirm = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString(0), mcUsrSign)
             grConFirmNumber.DataSource = moAllFirm
             With CmboFirmNumber
                 ' The combo gets its own table from a second query. Marks written into moAllFirm's
                 ' "Select" column do not reach it.
-                .Properties.DataSource = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString.Item(0), mcUsrSign)
+                .Properties.DataSource = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString(0), mcUsrSign)
                 .Properties.DisplayMember = "Firm"
                 .Properties.ValueMember = "Firm Number"
             End With
@@ -82,7 +82,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
             mcUsrSign = ""
 
             mcQryStr = "select 0 as ""Select"",Firm.cuserfirmcode as ""FirmNumber"" ,firm.cfirmname as ""Firm"" from tblfirmcreation@cmldlink Firm"
-            moAllFirm = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString.Item(0), mcUsrSign)
+            moAllFirm = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString(0), mcUsrSign)
             grConFirmNumber.DataSource = moAllFirm
             ' Only the "Select" check column can be edited; firm names stay read-only.
             grVwFirmNumber.Columns("Firm").OptionsColumn.AllowEdit = False
@@ -99,7 +99,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
                     SingleSql += " and tblctclterminal.cfirmnumber='" + Replace(Firm, "'", "''") + "'"
                 End If
                 SingleSql += " order by tblctclterminal.cfirmnumber "
-                moDTFirmNumber = ModDataCall.LD_DataTable(SingleSql, gcUserId, gcUserPass, gcDataString.Item(0), SingleUsrSign)
+                moDTFirmNumber = ModDataCall.LD_DataTable(SingleSql, gcUserId, gcUserPass, gcDataString(0), SingleUsrSign)
                 If moDTFirmNumber IsNot Nothing Then
                     If moDTFirmNumber.Rows.Count > 0 Then
                         For mnCount = 0 To moDTFirmNumber.Rows.Count
@@ -149,7 +149,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
             mcQryStr += " from tblctclterminal@cmldlink"
             mcQryStr += " order by tblctclterminal.cterminal"
 
-            moDtDataNavigator = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString.Item(0), mcUsrSign)
+            moDtDataNavigator = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString(0), mcUsrSign)
             dnFillDisplay.DataSource = moDtDataNavigator
         Catch ex As Exception
             CatchOperations(ex, Me)
@@ -175,7 +175,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
             mcQryStr += " from tblctclterminal@cmldlink"
             mcQryStr += " order by tblctclterminal.cterminal"
 
-            grConCTCLTerminal.DataSource = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString.Item(0), mcUsrSign)
+            grConCTCLTerminal.DataSource = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString(0), mcUsrSign)
 
         Catch ex As Exception
             CatchOperations(ex, Me)
@@ -206,7 +206,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
             mcQryStr += " and tblctclterminal.creplacecode = ldfibs.oowncode"
             mcQryStr += " and tblctclterminal.cterminal ='" + Replace(TerminalCode, "'", "''") + "'"
 
-            DTTradeDate = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString.Item(0), mcUsrSign)
+            DTTradeDate = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString(0), mcUsrSign)
 
             ' Only exchange and product are cleared here. If the query returns no rows, the other
             ' fields keep the previous terminal's values.
@@ -352,7 +352,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
             ' The wait form is closed before the procedure call, so it is not showing while the
             ' database works.
             WaitForm.Instance("Loading...", Nothing) = False
-            mcPkCol = CStr(ModDataCall.LD_ExecProcedure("ZENSATRO.SP_GenCTClTerminal", moSaveArray, gcUserId, gcUserPass, gcDataString.Item(0), 1))
+            mcPkCol = CStr(ModDataCall.LD_ExecProcedure("ZENSATRO.SP_GenCTClTerminal", moSaveArray, gcUserId, gcUserPass, gcDataString(0), 1))
             ' A result beginning "99" means success; the message starts at the fourth character.
             ' Any other code shows its message and returns without refreshing. A result shorter
             ' than three characters raises and goes to CatchOperations.

@@ -33,14 +33,14 @@ Partial Public Class FrmLdBackOfficeTerminal
     ''' RaiseEvent on any of these does nothing when no handler is attached, so the form behaves the
     ''' same whether or not a host listens.
     ''' </summary>
-    Public Event frmAdd As frmAddEventHandler
-    Public Event frmEdit As frmEditEventHandler
-    Public Event frmDelete As frmDeleteEventHandler
-    Public Event frmSave As frmSaveEventHandler
-    Public Event frmExcel As frmExcelEventHandler
-    Public Event frmFind As frmFindEventHandler
-    Public Event frmBrowse As frmBrowseEventHandler
-    Public Event frmExit As frmExitEventHandler
+    Private Event frmAdd As frmAddEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmExcel As frmExcelEventHandler
+    Private Event frmFind As frmFindEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmExit As frmExitEventHandler
     Private mbFormClose As Boolean
     Dim mncount As Integer
     Dim moFirm As String

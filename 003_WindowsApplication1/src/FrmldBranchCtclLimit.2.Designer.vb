@@ -663,4 +663,45 @@ Partial Class FrmldBranchCtclLimit
 
     End Sub
     Friend WithEvents EmptySpaceItem3 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents ctxtcreditnetavailmargin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents ctxtcreditupto As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtdebinetavailmargin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtdebitupto As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grConFirm As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grConbranchctcl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwbranchctcllimit As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lebranchcode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leproductctode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblproductcode As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblbranch As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lbldebitupto As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lbldebitnetavailmargin As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblcreditupto As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblcreditnetavailmargin As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents imgcollection As DevExpress.Utils.ImageCollection
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents DNFillDisplay As DevExpress.XtraEditors.DataNavigator
 End Class

@@ -58,4 +58,21 @@ Partial Class frmBranchActivation
     Friend WithEvents grConFirmDetail As DevExpress.XtraGrid.GridControl
     Friend WithEvents grvwFirmDetail As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents nsel As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents lbllogintype As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboLoginType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cTxtUserCreatedAS As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblUserCreated As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents Repochkldfirm As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents cfirmnumber As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkselectallBranch As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSelectAllBrok As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkselectAllProfile As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents tbpagOther As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grConOtherPermit As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwOherPermit As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
 End Class

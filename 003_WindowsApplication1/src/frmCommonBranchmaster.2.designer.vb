@@ -710,4 +710,48 @@ Partial Class frmCommonBranchmaster
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents RepositoryItemComboBox1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents DxErrorProvider As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents DxValidationProvider As DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents imgCommanBranchMaster As DevExpress.Utils.ImageCollection
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents BarButtonItem1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ctxtStatusBarText As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
+    Friend WithEvents StyleController1 As DevExpress.XtraEditors.StyleController
+    Friend WithEvents GrpUtiCityMaster As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents leNSDLDPID As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leCDSLDPID As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leLDFirmName As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblNSDLDPID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtNSDLBranch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNSDLBranch As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtCDSLBranch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblCDSLBranch As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblLDBranch As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents DNFillDisplay As DevExpress.XtraEditors.DataNavigator
+    Friend WithEvents ctxtLDBranch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblFirmname As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblCDSLDPID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblBranchCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtBranchCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grConCommonBranch As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwCommonBranch As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CCOMMONBRANCHCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CFIRMNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CLDBRANCHCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NCDSLDPID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCDSLBRANCHCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CNSDLDPID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CNSDLBRANCHCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
 End Class

@@ -211,4 +211,66 @@ Partial Public Class frmMenu
         Return lstBack
     End Function
 
+    Private Sub mnuIpMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIpMaster.ItemClick
+        Dim lcmenuname As String = "LDCtclIPMaster"
+        Dim lcformName As String = ""
+
+        Dim lcview As Boolean
+
+        ' CheckRole decides by menu name whether the user may open this screen. On False nothing
+        ' is opened and the menu item stays enabled.
+        lcview = CheckRole(lcmenuname, lcformName)
+        If lcview = False Then
+            Exit Sub
+        Else
+            Call MainformDisplay()
+            ' Naming the form class directly uses the VB default instance, so while it is open a
+            ' repeat click reaches the same form. Disabling the menu item afterwards keeps it from
+            ' being opened twice; this handler never re-enables it.
+            FrmLdIPMaster.MdiParent = Me
+            FrmLdIPMaster.Show()
+            mnuIpMaster.Enabled = False
+        End If
+    End Sub
+
+    Private Sub mnuctclbranchcode_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuctclbranchcode.ItemClick
+        Dim lcmenuname As String = "LDCtclBranchGroup"
+        Dim lcformName As String = ""
+
+        Dim lcview As Boolean
+
+        lcview = CheckRole(lcmenuname, lcformName)
+        If lcview = False Then
+            Exit Sub
+        Else
+            Call MainformDisplay()
+            FrmLdCtclBranch.MdiParent = Me
+            FrmLdCtclBranch.Show()
+            mnuctclbranchcode.Enabled = False
+        End If
+    End Sub
+
+    Private Sub mnubranchctclmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubranchctclmaster.ItemClick
+        Dim lcmenuname As String = "LDBranchCtclLimit"
+        Dim lcformName As String = ""
+        Dim lcview As Boolean
+
+        lcview = CheckRole(lcmenuname, lcformName)
+        If lcview = False Then
+            Exit Sub
+        Else
+            Call MainformDisplay()
+            FrmldBranchCtclLimit.MdiParent = Me
+            FrmldBranchCtclLimit.Show()
+            mnubranchctclmaster.Enabled = False
+        End If
+    End Sub
+
+    Private Sub mnuldrelation_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldrelation.ItemClick
+        Call MainformDisplay()
+        frmLDRelationshipMaster.MdiParent = Me
+        frmLDRelationshipMaster.Show()
+        mnuldrelation.Enabled = False
+    End Sub
+
 End Class

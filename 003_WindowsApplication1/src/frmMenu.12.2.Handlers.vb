@@ -116,21 +116,6 @@ Partial Public Class frmMenu
         mnubravaNixsMaster.Enabled = False
     End Sub
 
-    Private Sub mnuLdBackOfficeTerminal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdBackOfficeTerminal.ItemClick
-        Call MainformDisplay()
-        FrmLdBackOfficeTerminal.MdiParent = Me
-        FrmLdBackOfficeTerminal.Show()
-        mnuLdBackOfficeTerminal.Enabled = False
-
-    End Sub
-
-    Private Sub mnuLdCTCLTerminal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdCTCLTerminal.ItemClick
-        Call MainformDisplay()
-        FrmLDCTCLTerminal.MdiParent = Me
-        FrmLDCTCLTerminal.Show()
-        mnuLdCTCLTerminal.Enabled = False
-    End Sub
-
     Private Sub mnuCDSLCourierMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLCourierMaster.ItemClick
         Call MainformDisplay()
         ' Each click creates a new form, so disabling the item is what keeps it to one window. The

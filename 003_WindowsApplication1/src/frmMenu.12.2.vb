@@ -160,4 +160,19 @@ Partial Public Class frmMenu
         mnuldDepositoryMast.Enabled = False
     End Sub
 
+    Private Sub mnuLdBackOfficeTerminal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdBackOfficeTerminal.ItemClick
+        Call MainformDisplay()
+        FrmLdBackOfficeTerminal.MdiParent = Me
+        FrmLdBackOfficeTerminal.Show()
+        mnuLdBackOfficeTerminal.Enabled = False
+
+    End Sub
+
+    Private Sub mnuLdCTCLTerminal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdCTCLTerminal.ItemClick
+        Call MainformDisplay()
+        FrmLDCTCLTerminal.MdiParent = Me
+        FrmLDCTCLTerminal.Show()
+        mnuLdCTCLTerminal.Enabled = False
+    End Sub
+
 End Class

@@ -26,18 +26,6 @@ Partial Public Class frmMenu
         mnuClientFeesMidification.Enabled = False
     End Sub
 
-    Private Sub mnuCTCLTermMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCTCLTermMast.ItemClick
-        MainformDisplay()
-        ' A form cannot be both an MDI container and an MDI child. Setting MdiParent while
-        ' IsMdiContainer is True throws ArgumentException, so IsMdiContainer has to be cleared
-        ' first.
-        FrmLDGCTCLTerminalMast.IsMdiContainer = False
-        FrmLDGCTCLTerminalMast.MdiParent = Me
-        FrmLDGCTCLTerminalMast.Show()
-        mnuCTCLTermMast.Enabled = False
-
-    End Sub
-
     Private Sub mnuCDSLDebarredEntityMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLDebarredEntityMast.ItemClick
         MainformDisplay()
         ' Forms built with New get their depository through DpDetail. Each click makes a fresh
@@ -398,13 +386,6 @@ Partial Public Class frmMenu
         FrmLDCategoryMaster.MdiParent = Me
         FrmLDCategoryMaster.Show()
         mnuLdCategoryMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuNeatTerminalRegistration_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNeatTerminalRegistration.ItemClick
-        MainformDisplay()
-        FrmNeatTerminalRegistration.MdiParent = Me
-        FrmNeatTerminalRegistration.Show()
-        mnuNeatTerminalRegistration.Enabled = False
     End Sub
 
     Private Sub mnuLdInvestorGroup_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdInvestorGroup.ItemClick

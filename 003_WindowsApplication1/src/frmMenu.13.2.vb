@@ -22,4 +22,23 @@ Partial Public Class frmMenu
         mnuTradingMemberDetails.Enabled = False
     End Sub
 
+    Private Sub mnuCTCLTermMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCTCLTermMast.ItemClick
+        MainformDisplay()
+        ' A form cannot be both an MDI container and an MDI child. Setting MdiParent while
+        ' IsMdiContainer is True throws ArgumentException, so IsMdiContainer has to be cleared
+        ' first.
+        FrmLDGCTCLTerminalMast.IsMdiContainer = False
+        FrmLDGCTCLTerminalMast.MdiParent = Me
+        FrmLDGCTCLTerminalMast.Show()
+        mnuCTCLTermMast.Enabled = False
+
+    End Sub
+
+    Private Sub mnuNeatTerminalRegistration_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNeatTerminalRegistration.ItemClick
+        MainformDisplay()
+        FrmNeatTerminalRegistration.MdiParent = Me
+        FrmNeatTerminalRegistration.Show()
+        mnuNeatTerminalRegistration.Enabled = False
+    End Sub
+
 End Class

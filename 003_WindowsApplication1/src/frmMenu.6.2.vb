@@ -49,4 +49,14 @@ Partial Public Class frmMenu
         mnusubproduct.Enabled = False
     End Sub
 
+    Private Sub mnubractivation_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnubractivation.ItemClick
+        ' Same effect as the Not Checkrole form used in the other handlers: a refused role exits
+        ' before any form opens or any item is disabled.
+        If Checkrole("BRANCHACTIVATION", "Branch Activation") = False Then Exit Sub
+        MainformDisplay()
+        frmBranchActivation.MdiParent = Me
+        frmBranchActivation.Show()
+        mnubractivation.Enabled = False
+    End Sub
+
 End Class

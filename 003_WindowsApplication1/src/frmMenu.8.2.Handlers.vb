@@ -138,14 +138,6 @@ Partial Public Class frmMenu
         mnusetmenulevel.Enabled = False
     End Sub
 
-    Private Sub mnecommbrmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnecommbrmaster.ItemClick
-
-        MainformDisplay()
-        frmCommonBranchmaster.MdiParent = Me
-        frmCommonBranchmaster.Show()
-        mnecommbrmaster.Enabled = False
-    End Sub
-
     Private Sub mnuutireport11_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport11.ItemClick
         Dim frmscommon2 As New frmcomrpt
         MainformDisplay()

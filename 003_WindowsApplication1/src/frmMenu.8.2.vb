@@ -251,4 +251,12 @@ Partial Public Class frmMenu
         mnujrgschmmaster.Enabled = False
     End Sub
 
+    Private Sub mnecommbrmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnecommbrmaster.ItemClick
+
+        MainformDisplay()
+        frmCommonBranchmaster.MdiParent = Me
+        frmCommonBranchmaster.Show()
+        mnecommbrmaster.Enabled = False
+    End Sub
+
 End Class

@@ -274,15 +274,6 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub mnuldbranchmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbranchmaster.ItemClick
-        MainformDisplay()
-
-        frmLDBranchmaster.MdiParent = Me
-        frmLDBranchmaster.Show()
-        mnuldbranchmaster.Enabled = False
-
-    End Sub
-
     Private Sub mnuwatermark_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuwatermark.ItemClick
         ' MainformDisplay is not called before showing this screen.
         frmwatermark.MdiParent = Me

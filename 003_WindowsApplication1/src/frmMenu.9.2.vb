@@ -190,4 +190,13 @@ Partial Public Class frmMenu
         mnucarryBrok.Enabled = False
     End Sub
 
+    Private Sub mnuldbranchmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbranchmaster.ItemClick
+        MainformDisplay()
+
+        frmLDBranchmaster.MdiParent = Me
+        frmLDBranchmaster.Show()
+        mnuldbranchmaster.Enabled = False
+
+    End Sub
+
 End Class

@@ -59,12 +59,6 @@ Partial Public Class frmMenu
         mnuCddModification.Enabled = False
     End Sub
 
-    Private Sub mnuCIPScoreBranchMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCIPScoreBranchMaster.ItemClick
-        frmcipscorebranchmaster.MdiParent = Me
-        frmcipscorebranchmaster.Show()
-        mnuCIPScoreBranchMaster.Enabled = False
-    End Sub
-
     Private Sub mnuDatamissmatchReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDatamissmatchReport.ItemClick
         FrmDatamismatchReport.MdiParent = Me
         FrmDatamismatchReport.Show()

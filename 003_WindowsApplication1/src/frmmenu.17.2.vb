@@ -25,4 +25,10 @@ Partial Public Class frmMenu
         mnuPortfolioMaster.Enabled = False
     End Sub
 
+    Private Sub mnuCIPScoreBranchMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCIPScoreBranchMaster.ItemClick
+        frmcipscorebranchmaster.MdiParent = Me
+        frmcipscorebranchmaster.Show()
+        mnuCIPScoreBranchMaster.Enabled = False
+    End Sub
+
 End Class

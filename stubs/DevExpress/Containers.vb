@@ -821,6 +821,9 @@ Namespace DevExpress.XtraTab
         End Sub
         ''' <summary>When a middle click on a tab header fires; the stand-in's tabs take no middle clicks, so it is only held.</summary>
         Public Property TabMiddleClickFiringMode As TabMiddleClickFiringMode
+        Public Property ShowHeaderFocus As DefaultBoolean
+        Public Property TabPageWidth As Integer
+        Public Property ToolTipController As ToolTipController
     End Class
 
     Public Enum TabMiddleClickFiringMode

@@ -207,6 +207,14 @@ Namespace DevExpress.XtraGrid
         End Sub
 
     End Class
+
+    ''' <summary>What a column sorts by: its values or the text it shows.</summary>
+    Public Enum ColumnSortMode
+        [Default] = 0
+        Value = 1
+        DisplayText = 2
+        Custom = 3
+    End Enum
 End Namespace
 
 Namespace DevExpress.XtraGrid.Columns
@@ -489,5 +497,12 @@ Namespace DevExpress.XtraGrid.Columns
             Clear()
             AddRange(infos)
         End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.Data.Linq
+    ''' <summary>A data source that a designer places on a form and the code leaves unbound: a plain component.</summary>
+    Public Class LinqInstantFeedbackSource
+        Inherits System.ComponentModel.Component
     End Class
 End Namespace

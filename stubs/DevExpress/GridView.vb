@@ -402,10 +402,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return Nothing
         End Function
 
-        Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
-            Return GetRowCellValue(rowHandle, CObj(fieldName))
-        End Function
-
         Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
             Return GetRowCellValue(rowHandle, CObj(column))
         End Function
@@ -1166,7 +1162,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Public Property BestFitMaxRowCount As Integer = -1
+        Public Property ScrollStyle As ScrollStyleFlags
     End Class
+
+    ''' <summary>How a grid view scrolls while its scroll bar is dragged.</summary>
+    <Flags>
+    Public Enum ScrollStyleFlags
+        None = 0
+        LiveVertScroll = 1
+        LiveHorzScroll = 2
+    End Enum
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Base
