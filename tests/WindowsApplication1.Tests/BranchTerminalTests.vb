@@ -1,0 +1,126 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The branch and terminal screens (group B-LD-branch-terminal) as frmMenu opens them for the seeded user after
+' the HO login, against the local database (db/start.sh, db/119_branch_terminal.sql). Needs an X display.
+Public Class BranchTerminalTests
+    Private Shared Sub LogIn()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+    End Sub
+
+    ''' <summary>Clicks the menu item as the user does: frmMenu's own handler opens the screen.</summary>
+    Private Shared Function OpenFromMenu(menu As WindowsApplication1.frmMenu, item As String) As Form
+        Dim barItem = CType(menu.GetType().GetField("_" & item, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(menu), DevExpress.XtraBars.BarItem)
+        barItem.PerformClick()
+        Application.DoEvents()
+        Return menu.MdiChildren.SingleOrDefault()
+    End Function
+
+    <Theory>
+    <InlineData("mnubractivation", "frmBranchActivation")>
+    <InlineData("mnuCIPScoreBranchMaster", "frmcipscorebranchmaster")>
+    <InlineData("mnecommbrmaster", "frmCommonBranchmaster")>
+    <InlineData("mnuLdBackOfficeTerminal", "FrmLdBackOfficeTerminal")>
+    <InlineData("mnubranchctclmaster", "FrmldBranchCtclLimit")>
+    <InlineData("mnuldbranchmaster", "frmLDBranchmaster")>
+    <InlineData("mnuctclbranchcode", "FrmLdCtclBranch")>
+    <InlineData("mnuLdCTCLTerminal", "FrmLDCTCLTerminal")>
+    <InlineData("mnuCTCLTermMast", "FrmLDGCTCLTerminalMast")>
+    <InlineData("mnuIpMaster", "FrmLdIPMaster")>
+    <InlineData("mnuldrelation", "frmLDRelationshipMaster")>
+    <InlineData("mnuNeatTerminalRegistration", "FrmNeatTerminalRegistration")>
+    Public Sub MenuItemOpensItsScreen(item As String, screen As String)
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim opened As Form = Nothing, wasShown As Boolean
+        Dim shown = AnsweringYes(Sub()
+                                             menu.Show()
+                                             opened = OpenFromMenu(menu, item)
+                                             wasShown = opened IsNot Nothing AndAlso opened.Visible
+                                             If opened IsNot Nothing Then opened.Dispose()
+                                             menu.Hide()
+                                         End Sub)
+        Assert.True(wasShown, String.Join(" | ", shown))
+        Assert.Equal(screen, opened.GetType().Name)
+        Assert.True(Not shown.Any(Function(m) m.Contains("Application Error")), String.Join(vbLf, shown))
+    End Sub
+
+    ''' <summary>Runs the action, answering Yes to the questions the screen asks and OK to its messages; gives their captions.</summary>
+    Private Shared Function AnsweringYes(action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                                   If Not f.Modal Then Continue For
+                                   shown.Add(f.Text & "::" & Texts(f))
+                                   Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                   If yes IsNot Nothing Then yes.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    ''' <summary>Clicks the screen's toolbar button of that caption (LD_ToolBar names each button by it).</summary>
+    Private Shared Sub Toolbar(screen As Form, name As String)
+        Dim bar = Field(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
+        bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(b) b.Name = name).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Field(Of T)(screen As Form, name As String) As T
+        Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
+    End Function
+
+    ''' <summary>The IP and branch group masters: a new code for the ticked firm is saved, listed, and deleted again.</summary>
+    <Theory>
+    <InlineData("mnuIpMaster", "ctxtIpAddress", "10.0.0.2", "grvwIPMaster")>
+    <InlineData("mnuctclbranchcode", "ctxtctclbranch", "BRGROUP2", "grvwCtclBranch")>
+    Public Sub CodeForTheTickedFirmIsSavedListedAndDeleted(item As String, box As String, code As String, list As String)
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        Dim listed As New List(Of String), afterDelete As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, item)
+                                     Toolbar(screen, "Add")
+                                     Field(Of Control)(screen, box).Text = code
+                                     Dim firms = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFirmDetails")
+                                     firms.SetRowCellValue(0, "SEL", 1)
+                                     Toolbar(screen, "Save")
+                                     Dim codes = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, list)
+                                     For r = 0 To codes.RowCount - 1
+                                         listed.Add(CStr(codes.GetRowCellValue(r, codes.Columns(1))))
+                                     Next
+                                     ' The new code is shown again from the list, then deleted.
+                                     codes.FocusedRowHandle = listed.IndexOf(code)
+                                     Application.DoEvents()
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To codes.RowCount - 1
+                                         afterDelete.Add(CStr(codes.GetRowCellValue(r, codes.Columns(1))))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.Contains(code, listed)
+        Assert.DoesNotContain(code, afterDelete)
+        Assert.True(shown.Count(Function(m) m.EndsWith("Record Saved Successfully")) = 1, String.Join(vbLf, shown))
+        Assert.True(shown.Count(Function(m) m.EndsWith("Record Deleted Successfully")) = 1, String.Join(vbLf, shown))
+    End Sub
+
+    ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
+    Private Shared Function Texts(c As Control) As String
+        Dim fi = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(fi Is Nothing, "", CStr(fi.GetValue(c)))
+    End Function
+End Class
