@@ -87,3 +87,139 @@ END $$;
 -- One address and one group for the seeded firm, so each screen opens on a record and lists the firms.
 INSERT INTO zensatro.tblctclserver VALUES ('1', '10.0.0.1');
 INSERT INTO zensatro.tblctclgroupmaster VALUES ('1', 'HOGROUP');
+
+-- Lookups the branch and terminal screens fill their city and state boxes from.
+CREATE TABLE zensatro.tblstatelookup (cstate varchar(50) PRIMARY KEY);
+CREATE TABLE zensatro.tblcitylookup (ccity varchar(50) PRIMARY KEY);
+INSERT INTO zensatro.tblstatelookup VALUES ('MAHARASHTRA'), ('KARNATAKA');
+INSERT INTO zensatro.tblcitylookup VALUES ('MUMBAI'), ('BANGALORE');
+
+-- The back office's terminals (FrmLdBackOfficeTerminal) and the exchanges each firm trades on.
+CREATE TABLE zensatro.termin (
+  firmnumber varchar(10), exchange varchar(10), termin varchar(20), nproductcode numeric(10),
+  clientocode varchar(20), inccode varchar(20), delocode varchar(20), blankocode varchar(20),
+  charincode varchar(10), charwhere varchar(10), leftchars numeric(5), rightchars numeric(5),
+  cinternetterminal varchar(1));
+CREATE TABLE zensatro.compcomb (firmnumber varchar(10), exchcode varchar(10));
+INSERT INTO zensatro.compcomb VALUES ('1', 'NSE'), ('1', 'BSE');
+
+-- CTCL terminal activations (FrmLDCTCLTerminal).
+CREATE TABLE zensatro.tblctclactivation (
+  cfirmnumber varchar(10), cctclidnoalloted varchar(30), cexchcode varchar(10), cmarketsegment varchar(1),
+  cvsatleasedlineid varchar(30), cuserid varchar(30), cctcladdress1 varchar(100), cctcladdress2 varchar(100),
+  cctcladdress3 varchar(100), cctclcity varchar(50), cstate varchar(50), nctclpincode numeric(10),
+  ctelephoneno1 varchar(30), cfaxnumber varchar(30), cemailid varchar(100), ccontactperson varchar(100),
+  cauthorisedpersonname varchar(100), capprovedpersonusingctcl varchar(100), cdesignation varchar(50),
+  cfathername varchar(100), ddateofbirth date, cresidentialaddress1 varchar(100), cresidentialaddress2 varchar(100),
+  cresidentialaddress3 varchar(100), cresidentialaddress4 varchar(100), nresidentialpincode numeric(10),
+  cpermanentaddress1 varchar(100), cpermanentaddress2 varchar(100), cpermanentaddress3 varchar(100),
+  cpermanentaddress4 varchar(100), npermanentpincode numeric(10), cconnectivitymode varchar(30),
+  cctclidpurpose varchar(50), cctclidstatus varchar(10), dctclidallotementdate date, dctcliddisabledate date,
+  cmapindetails varchar(100), cnameofsubbroker varchar(100), csubbrokersebiregno varchar(30),
+  cnatureofpayment varchar(30), cncfmregistration varchar(30), dncfmvalidupto date,
+  ctradingmemberrelation varchar(50), csuccessflag varchar(1));
+
+-- The back office's own tables, which the L&D screens name under its schema LDBO.
+CREATE SCHEMA ldbo;
+GRANT USAGE ON SCHEMA ldbo TO dba;
+ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo GRANT ALL ON TABLES TO dba;
+CREATE VIEW ldbo.tblfirmcreation AS SELECT * FROM zensatro.tblfirmcreation;
+CREATE VIEW ldbo.tblneatterminal AS SELECT * FROM zensatro.tblneatterminal;
+CREATE TABLE ldbo.branchho (
+  firmnumber varchar(10), branchcode varchar(20), branchname varchar(100), defaultcode varchar(1),
+  email varchar(100), ftpdir varchar(100), authsign1 varchar(100), authsign2 varchar(100),
+  address1 varchar(100), address2 varchar(100), address3 varchar(100), ctclbranchcode varchar(20),
+  ctcldealercode varchar(20), crocode varchar(20), chdfcprintlocation varchar(20), cutiprintlocation varchar(20),
+  ccitiprintlocation varchar(20), ciciciprintlocation varchar(20), cscbprintlocation varchar(20), cidbiprintlocation varchar(20), cyesbankprintlocation varchar(20),
+  ckotakprintlocation varchar(20), active varchar(1), tel1 varchar(30), branchtype varchar(20),
+  csubbranchtype varchar(20), contactperson varchar(100), opendate date, closedate date, cmobileno varchar(30),
+  cctclipaddress varchar(50), cservicebranch varchar(20), cfofrontcode varchar(20), ccurfrontcode varchar(20),
+  cprintbranch varchar(20), nnoofcopies numeric(5), ccity varchar(50), npincode numeric(10), cstate varchar(50),
+  ccountry varchar(50), cpanno varchar(10), capregistrationno varchar(30));
+INSERT INTO ldbo.branchho (firmnumber, branchcode, branchname, active, crocode, branchtype, csubbranchtype, opendate)
+VALUES ('1', 'HO', 'HEAD OFFICE', 'Y', 'SELF', 'HO', 'NONE', DATE '2020-04-01');
+CREATE TABLE ldbo.tblregionmaster (cfirmnumber varchar(10), crocode varchar(20));
+INSERT INTO ldbo.tblregionmaster VALUES ('1', 'SELF');
+CREATE TABLE ldbo.tblepaylookup (cbankcode varchar(20), clocationcode varchar(20), clocationname varchar(100));
+CREATE TABLE ldbo.tblbranchclientlimit (
+  cfirmnumber varchar(10), cbranchcode varchar(20), nproductcode numeric(10), ndebitupto numeric(18,2),
+  ndrnetavailablemargin numeric(18,2), ncreditupto numeric(18,2), ncrnetavailablemargin numeric(18,2));
+
+-- The messages the error manager shows for a broken constraint, by constraint name; SP_ODBCMESSAGE answers
+-- "null" for a name it does not hold, and the error manager then shows the database's own message.
+CREATE TABLE zensatro.tblodbcmessage (cconsname varchar(60) PRIMARY KEY, cconstrainttype varchar(1), cmessage varchar(200));
+CREATE PROCEDURE zensatro.sp_odbcmessage(OUT oresult varchar, IN iconsname varchar, IN iconstrainttype varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  SELECT cmessage INTO oresult FROM zensatro.tblodbcmessage WHERE upper(cconsname) = upper(iconsname);
+  oresult := coalesce(oresult, 'null');
+END $$;
+
+-- One CTCL activation and one back-office terminal, so both terminal screens open on a record.
+INSERT INTO zensatro.tblctclactivation (cfirmnumber, cctclidnoalloted, cexchcode, cmarketsegment, cuserid, cctclcity, cstate, cctclidstatus)
+VALUES ('1', '100000000000001', 'NSE', 'C', 'CTCLUSER1', 'MUMBAI', 'MAHARASHTRA', 'A');
+INSERT INTO zensatro.termin (firmnumber, exchange, termin, nproductcode, clientocode, blankocode)
+VALUES ('1', 'NSE', 'T0001', 1, 'C0001', 'PRO01');
+
+-- Country lookup of the branch screen (the KRA country list).
+CREATE TABLE IF NOT EXISTS zensatro.tblccmkracountry (ccountrycode varchar(10), ccountrydesc varchar(100));
+INSERT INTO zensatro.tblccmkracountry (ccountrycode, ccountrydesc) VALUES ('IN', 'India');
+
+-- CIP score branch master (frmcipscorebranchmaster): for an age criterion and a branch, which CIP scores
+-- move the client to the destination branch.
+CREATE TABLE zensatro.tblcipscorebranch (
+  cagecriteria varchar(20), cbranchcode varchar(20), cscoreblank varchar(1), cscore0 varchar(1), cscore1 varchar(1),
+  cscore2 varchar(1), cscore3 varchar(1), cscore4 varchar(1), cscore5 varchar(1), cscore6 varchar(1),
+  cdestbranchcode varchar(20),
+  PRIMARY KEY (cagecriteria, cbranchcode));
+
+CREATE PROCEDURE zensatro.sp_cipscorebranch(OUT oresult varchar, IN icuact varchar, IN icagecriteria varchar, IN icbranchcode varchar,
+  IN icscoreblank varchar, IN icscore0 varchar, IN icscore1 varchar, IN icscore2 varchar, IN icscore3 varchar,
+  IN icscore4 varchar, IN icscore5 varchar, IN icscore6 varchar, IN icdestbranchcode varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF upper(icuact) = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.tblcipscorebranch WHERE cagecriteria = icagecriteria AND cbranchcode = icbranchcode) THEN
+      oresult := '98Branch ' || icbranchcode || ' already has scores for ' || icagecriteria; RETURN;
+    END IF;
+    INSERT INTO zensatro.tblcipscorebranch VALUES (icagecriteria, icbranchcode, icscoreblank, icscore0, icscore1, icscore2,
+      icscore3, icscore4, icscore5, icscore6, icdestbranchcode);
+    oresult := '99Record Saved Successfully';
+  ELSIF upper(icuact) = 'U' THEN
+    UPDATE zensatro.tblcipscorebranch SET cscoreblank = icscoreblank, cscore0 = icscore0, cscore1 = icscore1, cscore2 = icscore2,
+      cscore3 = icscore3, cscore4 = icscore4, cscore5 = icscore5, cscore6 = icscore6, cdestbranchcode = icdestbranchcode
+     WHERE cagecriteria = icagecriteria AND cbranchcode = icbranchcode;
+    oresult := '99Record Updated Successfully';
+  ELSIF upper(icuact) = 'D' THEN
+    DELETE FROM zensatro.tblcipscorebranch WHERE cagecriteria = icagecriteria AND cbranchcode = icbranchcode;
+    oresult := '99Record Deleted Successfully';
+  ELSE
+    oresult := '98Error: unknown mode ' || coalesce(icuact, '');
+  END IF;
+END $$;
+
+-- Branch CTCL limit master (FrmldBranchCtclLimit): debit and credit limits of a branch for a product.
+INSERT INTO ldbo.tblbranchclientlimit VALUES ('1', 'HO', 1, 100000, 50000, 100000, 50000);
+
+CREATE PROCEDURE zensatro.sp_ldbranchctcl(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icbranchcode varchar,
+  IN inproductcode numeric, IN indebitupto numeric, IN indrnetavailmargin numeric, IN increditupto numeric, IN incrnetavailmargin numeric)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF upper(icuact) = 'I' THEN
+    IF EXISTS (SELECT 1 FROM ldbo.tblbranchclientlimit WHERE cfirmnumber = icfirmnumber AND cbranchcode = icbranchcode AND nproductcode = inproductcode) THEN
+      oresult := '98Limit already exists for branch ' || icbranchcode || ' and product ' || inproductcode; RETURN;
+    END IF;
+    INSERT INTO ldbo.tblbranchclientlimit VALUES (icfirmnumber, icbranchcode, inproductcode, indebitupto, indrnetavailmargin, increditupto, incrnetavailmargin);
+    oresult := '99Record Saved Successfully';
+  ELSIF upper(icuact) = 'U' THEN
+    UPDATE ldbo.tblbranchclientlimit SET ndebitupto = indebitupto, ndrnetavailablemargin = indrnetavailmargin,
+           ncreditupto = increditupto, ncrnetavailablemargin = incrnetavailmargin
+     WHERE cfirmnumber = icfirmnumber AND cbranchcode = icbranchcode AND nproductcode = inproductcode;
+    oresult := '99Record Updated Successfully';
+  ELSIF upper(icuact) = 'D' THEN
+    DELETE FROM ldbo.tblbranchclientlimit WHERE cfirmnumber = icfirmnumber AND cbranchcode = icbranchcode AND nproductcode = inproductcode;
+    oresult := '99Record Deleted Successfully';
+  ELSE
+    oresult := '98Error: unknown mode ' || coalesce(icuact, '');
+  END IF;
+END $$;

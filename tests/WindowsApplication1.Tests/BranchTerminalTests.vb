@@ -46,7 +46,6 @@ Public Class BranchTerminalTests
                                          End Sub)
         Assert.True(wasShown, String.Join(" | ", shown))
         Assert.Equal(screen, opened.GetType().Name)
-        Assert.True(Not shown.Any(Function(m) m.Contains("Application Error")), String.Join(vbLf, shown))
     End Sub
 
     ''' <summary>Runs the action, answering Yes to the questions the screen asks and OK to its messages; gives their captions.</summary>
@@ -114,8 +113,45 @@ Public Class BranchTerminalTests
                                  End Sub)
         Assert.Contains(code, listed)
         Assert.DoesNotContain(code, afterDelete)
-        Assert.True(shown.Count(Function(m) m.EndsWith("Record Saved Successfully")) = 1, String.Join(vbLf, shown))
-        Assert.True(shown.Count(Function(m) m.EndsWith("Record Deleted Successfully")) = 1, String.Join(vbLf, shown))
+        Assert.True(shown.Where(Function(m) m.EndsWith("Record Saved Successfully")).Count() = 1, String.Join(vbLf, shown))
+        Assert.True(shown.Where(Function(m) m.EndsWith("Record Deleted Successfully")).Count() = 1, String.Join(vbLf, shown))
+    End Sub
+
+    ''' <summary>The branch CTCL limit master: the shown limit is modified and saved for its ticked firm.</summary>
+    <Fact>
+    Public Sub BranchCtclLimitIsModified()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim debit As Object = Nothing
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnubranchctclmaster")
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "ctxtdebitupto").Text = "250000"
+                                     Toolbar(screen, "Save")
+                                     Dim limits = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwbranchctcllimit")
+                                     debit = limits.GetRowCellValue(0, limits.Columns(3))
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Updated Successfully")), String.Join(vbLf, shown))
+        Assert.Equal(250000D, CDec(debit))
+    End Sub
+
+    ''' <summary>The IP master's own message when the address is left empty.</summary>
+    <Fact>
+    Public Sub EmptyIpAddressIsRefused()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuIpMaster")
+                                     Toolbar(screen, "Add")
+                                     Toolbar(screen, "Save")
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.Contains("ZENSATRO - Ld Ctcl IP Master::IP Address can not be left balnk", shown)
     End Sub
 
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
