@@ -84,9 +84,10 @@ BEGIN
 END $$;
 
 
--- One address and one group for the seeded firm, so each screen opens on a record and lists the firms.
+-- One address, group and NEAT machine for the seeded firm, so each screen opens on a record and lists the firms.
 INSERT INTO zensatro.tblctclserver VALUES ('1', '10.0.0.1');
 INSERT INTO zensatro.tblctclgroupmaster VALUES ('1', 'HOGROUP');
+INSERT INTO zensatro.tblneatterminal VALUES ('NEATPC00', '1', 'Cash', 'NEAT0000');
 
 -- Lookups the branch and terminal screens fill their city and state boxes from.
 CREATE TABLE zensatro.tblstatelookup (cstate varchar(50) PRIMARY KEY);

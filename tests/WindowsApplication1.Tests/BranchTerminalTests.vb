@@ -71,13 +71,19 @@ Public Class BranchTerminalTests
 
     ''' <summary>Clicks the screen's toolbar button of that caption (LD_ToolBar names each button by it).</summary>
     Private Shared Sub Toolbar(screen As Form, name As String)
-        Dim bar = Field(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
+        ' The framework screens (FrmCore) carry their toolbar in the menu bar control mnuBarAutomate.
+        Dim holder As Object = If(screen.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing, Field(Of Control)(screen, "mnuBarAutomate"), screen)
+        Dim bar = CType(holder.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(holder), DevExpress.XtraBars.BarManager)
         bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(b) b.Name = name).PerformClick()
         Application.DoEvents()
     End Sub
 
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
-        Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
+        Dim type = screen.GetType()
+        While type.GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing
+            type = type.BaseType
+        End While
+        Return CType(type.GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
 
     ''' <summary>The IP and branch group masters: a new code for the ticked firm is saved, listed, and deleted again.</summary>
@@ -152,6 +158,37 @@ Public Class BranchTerminalTests
                                      menu.Hide()
                                  End Sub)
         Assert.Contains("ZENSATRO - Ld Ctcl IP Master::IP Address can not be left balnk", shown)
+    End Sub
+
+    ''' <summary>The CIP score branch master saves the scores that move a branch's clients, and lists them when opened again.</summary>
+    <Fact>
+    Public Sub CipScoresOfABranchAreSaved()
+        LogIn()
+        Dim listed As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     Dim menu As New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuCIPScoreBranchMaster")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leage").EditValue = "N"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lebranchtype").EditValue = "HO"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leDestBranchType").EditValue = "HO"
+                                     Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkscore3").Checked = True
+                                     Toolbar(screen, "Save")
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                     menu = New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuCIPScoreBranchMaster")
+                                     Dim rows = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
+                                     For r = 0 To rows.RowCount - 1
+                                         listed.Add(rows.GetRowCellValue(r, "CBRANCHCODE") & "/" & rows.GetRowCellValue(r, "CSCORE3"))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("HO/Y", listed)
     End Sub
 
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
