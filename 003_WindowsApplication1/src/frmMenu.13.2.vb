@@ -22,6 +22,25 @@ Partial Public Class frmMenu
         mnuTradingMemberDetails.Enabled = False
     End Sub
 
+    Private Sub mnuCTCLTermMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCTCLTermMast.ItemClick
+        MainformDisplay()
+        ' A form cannot be both an MDI container and an MDI child. Setting MdiParent while
+        ' IsMdiContainer is True throws ArgumentException, so IsMdiContainer has to be cleared
+        ' first.
+        FrmLDGCTCLTerminalMast.IsMdiContainer = False
+        FrmLDGCTCLTerminalMast.MdiParent = Me
+        FrmLDGCTCLTerminalMast.Show()
+        mnuCTCLTermMast.Enabled = False
+
+    End Sub
+
+    Private Sub mnuNeatTerminalRegistration_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNeatTerminalRegistration.ItemClick
+        MainformDisplay()
+        FrmNeatTerminalRegistration.MdiParent = Me
+        FrmNeatTerminalRegistration.Show()
+        mnuNeatTerminalRegistration.Enabled = False
+    End Sub
+
     ''' <summary>
     ''' The method name does not match the item. The Handles clause binds it to mnuldBulkBrokUpdate.
     ''' </summary>

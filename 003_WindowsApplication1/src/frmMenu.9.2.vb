@@ -205,6 +205,15 @@ Partial Public Class frmMenu
         mnucarryBrok.Enabled = False
     End Sub
 
+    Private Sub mnuldbranchmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbranchmaster.ItemClick
+        MainformDisplay()
+
+        frmLDBranchmaster.MdiParent = Me
+        frmLDBranchmaster.Show()
+        mnuldbranchmaster.Enabled = False
+
+    End Sub
+
     Private Sub mnuConScripBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuConScripBrok.ItemClick
         MainformDisplay()
         ' Only the slab-verify flag is cleared here; mbCalledFromClient keeps its current value.
