@@ -41,7 +41,12 @@ Partial Class frmFormInventory
     Friend WithEvents DNFillDisplayinventory As DevExpress.XtraEditors.DataNavigator
     Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
 
+    Private Delegate Sub InventoryEvent1EventHandler()
     Private Event InventoryEvent1 As frmFormInventory.InventoryEvent1EventHandler
+    Private Delegate Sub InventoryEvent2EventHandler()
     Private Event InventoryEvent2 As frmFormInventory.InventoryEvent2EventHandler
+    Private Delegate Sub InventoryEvent3EventHandler()
     Private Event InventoryEvent3 As frmFormInventory.InventoryEvent3EventHandler
+    ' Joined from frmFormInventory.vb, the other version: the designer's component container.
+    Private components As System.ComponentModel.IContainer
 End Class

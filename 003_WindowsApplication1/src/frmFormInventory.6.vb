@@ -352,6 +352,7 @@ Public Class frmFormInventory
             lcfile = "INWARD.csv"
             ' Overwrites any earlier INWARD.csv and writes it in the system default code page.
             Dim loFS = New System.IO.StreamWriter(gcLocalOutPutFolder + "\" + lcfile, False, System.Text.Encoding.Default)
+            Dim io As Integer
             For io = 0 To grvwinventory.RowCount - 1
 
                 ' Writing stops at the first row with no form number; rows after it are not

@@ -27,4 +27,62 @@ Partial Public Class frmMenu
         mnuldfamily.Enabled = False
     End Sub
 
+
+    Private Sub mnucheckupdates_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucheckupdates.ItemClick
+        MainformDisplay()
+        frmCheckUpdates.MdiParent = Me
+        frmCheckUpdates.Show()
+        mnucheckupdates.Enabled = False
+    End Sub
+
+    Private Sub mnuSMSSetting_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSMSSetting.ItemClick
+        Dim lcCAN As String = "SMSSetting"
+        Dim lcDisplayname As String = ""
+
+        ' When Checkrole fails the handler returns before any form is opened or the item disabled,
+        ' so the item stays enabled and can be tried again.
+        If Not Checkrole(lcCAN, lcDisplayname) Then
+            Exit Sub
+        End If
+
+        MainformDisplay()
+        frmSMSSetting.MdiParent = Me
+        frmSMSSetting.Show()
+        mnuSMSSetting.Enabled = False
+    End Sub
+
+    Private Sub mnuSendSMS_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSendSMS.ItemClick
+        Dim lcCAN As String = "SendSMS"
+        Dim lcDisplayname As String = ""
+
+        If Not Checkrole(lcCAN, lcDisplayname) Then
+            Exit Sub
+        End If
+
+        MainformDisplay()
+        frmSendSMS.MdiParent = Me
+        frmSendSMS.Show()
+        mnuSendSMS.Enabled = False
+    End Sub
+
+    Private Sub mnuforminventory_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuforminventory.ItemClick
+        MainformDisplay()
+        frmFormInventory.MdiParent = Me
+        frmFormInventory.Show()
+        mnuforminventory.Enabled = False
+    End Sub
+
+    Private Sub mnuUserMenuSetting_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserMenuSetting.ItemClick
+        MainformDisplay()
+        frmUserMenuLevel.MdiParent = Me
+        frmUserMenuLevel.Show()
+        mnuUserMenuSetting.Enabled = False
+    End Sub
+
+    Private Sub mnuuserrole_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuuserrole.ItemClick
+        MainformDisplay()
+        FrmUserRole.MdiParent = Me
+        FrmUserRole.Show()
+        mnuuserrole.Enabled = False
+    End Sub
 End Class

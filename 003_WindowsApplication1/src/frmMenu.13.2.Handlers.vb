@@ -176,26 +176,6 @@ Partial Public Class frmMenu
         mnuNSDLHolidayMaster.Enabled = False
     End Sub
 
-    Private Sub mnucdslpledgeemaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucdslpledgeemaster.ItemClick
-        MainformDisplay()
-        frmPledgePreference.MdiParent = Me
-        ' The CDSL and NSDL pledgee items share the default instance of frmPledgePreference and
-        ' pass 2 and 3. No handler in this file sets 1.
-        frmPledgePreference.nPledgeindex = 2
-        frmPledgePreference.Show()
-        mnucdslpledgeemaster.Enabled = False
-    End Sub
-
-    Private Sub mnunsdlpledgeemaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlpledgeemaster.ItemClick
-        MainformDisplay()
-        frmPledgePreference.MdiParent = Me
-        ' This shares the form object with the CDSL pledgee item, so whichever index was set last
-        ' is the one the form holds.
-        frmPledgePreference.nPledgeindex = 3
-        frmPledgePreference.Show()
-        mnunsdlpledgeemaster.Enabled = False
-    End Sub
-
     Private Sub MnuCDSLRejectioMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MnuCDSLRejectioMaster.ItemClick
         MainformDisplay()
         Dim objfrmCDSLRejectionMaster As New frmCDSLRejectionMaster(New DpDetail(Depository.CDSL))

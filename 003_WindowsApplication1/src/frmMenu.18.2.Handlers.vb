@@ -121,21 +121,6 @@ Partial Public Class frmMenu
         mnuimpNSDLCorporateSign.Enabled = False
     End Sub
 
-    Private Sub mnuDomainname_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDomainname.ItemClick
-        Const cModule As String = "Domainname"
-        Const cModule1 As String = ""
-        If Checkrole(cModule, cModule1) = False Then Exit Sub
-        FrmDomainName.MdiParent = Me
-        FrmDomainName.Show()
-        mnuDomainname.Enabled = False
-    End Sub
-
-    Private Sub mnuAutoSMSsetting_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuAutoSMSsetting.ItemClick
-        frmAutosmsmailsetting.MdiParent = Me
-        frmAutosmsmailsetting.Show()
-        mnuAutoSMSsetting.Enabled = False
-    End Sub
-
     Private Sub mnurptautosmsemaillog_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnurptsmsemaillog.ItemClick
         Dim frmrptall As New frmRptAll
         frmrptall.MdiParent = Me
@@ -183,12 +168,6 @@ Partial Public Class frmMenu
         frmCKYCConsentSetting.MdiParent = Me
         frmCKYCConsentSetting.Show()
         mnuCKYCConsentsetting.Enabled = False
-    End Sub
-
-    Private Sub mnuDishonorExport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDishonorExport.ItemClick
-        frmDishonorEntry.MdiParent = Me
-        frmDishonorEntry.Show()
-        mnuDishonorExport.Enabled = False
     End Sub
 
     Private Sub mnuEstamping_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuEstamping.ItemClick

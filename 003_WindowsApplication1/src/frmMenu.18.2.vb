@@ -25,4 +25,25 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+
+    Private Sub mnuDomainname_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDomainname.ItemClick
+        Const cModule As String = "Domainname"
+        Const cModule1 As String = ""
+        If Checkrole(cModule, cModule1) = False Then Exit Sub
+        FrmDomainName.MdiParent = Me
+        FrmDomainName.Show()
+        mnuDomainname.Enabled = False
+    End Sub
+
+    Private Sub mnuAutoSMSsetting_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuAutoSMSsetting.ItemClick
+        frmAutosmsmailsetting.MdiParent = Me
+        frmAutosmsmailsetting.Show()
+        mnuAutoSMSsetting.Enabled = False
+    End Sub
+
+    Private Sub mnuDishonorExport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDishonorExport.ItemClick
+        frmDishonorEntry.MdiParent = Me
+        frmDishonorEntry.Show()
+        mnuDishonorExport.Enabled = False
+    End Sub
 End Class

@@ -2,38 +2,6 @@ Imports DevExpress.XtraBars
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnumandatory_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnumandatory.ItemClick
-        ' The role check runs before any menu item is touched, so a refused user keeps every item
-        ' enabled and can try again.
-        If Not Checkrole("setresetmandatory", "") Then
-            Exit Sub
-        End If
-        ' This handler and mnuResetDisplay check the same role and disable the same four items, so
-        ' opening either form locks all four entries.
-        mnucompparameter.Enabled = False
-        mnCompany.Enabled = False
-        mnumandatory.Enabled = False
-        mnuResetDisplay.Enabled = False
-
-        FrmSetMandatory.MdiParent = Me
-        FrmSetMandatory.Show()
-        mnucompparameter.Enabled = False
-    End Sub
-
-    Private Sub mnuResetDisplay_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuResetDisplay.ItemClick
-        If Not Checkrole("setresetmandatory", "") Then
-            Exit Sub
-        End If
-        ' Same role and the same four items as mnumandatory, so the two entries lock each other.
-        mnucompparameter.Enabled = False
-        mnCompany.Enabled = False
-        mnumandatory.Enabled = False
-        mnuResetDisplay.Enabled = False
-
-        frmReset.MdiParent = Me
-        frmReset.Show()
-    End Sub
-
     Private Sub mnuCDSLComp_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCDSLComp.ItemClick
         MainformDisplay()
         FrmCDSLCompany.MdiParent = Me

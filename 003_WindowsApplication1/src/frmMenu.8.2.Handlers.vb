@@ -111,13 +111,6 @@ Partial Public Class frmMenu
         DisplayInfo.Enabled = False
     End Sub
 
-    Private Sub mnUser_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnUser.ItemClick
-        MainformDisplay()
-        frmUser.MdiParent = Me
-        frmUser.Show()
-        mnUser.Enabled = False
-    End Sub
-
     Private Sub mnuInitBatch_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInitBatch.ItemClick
         Dim prole As String = "Reinitbatch"
         Dim pchoice As String = ""

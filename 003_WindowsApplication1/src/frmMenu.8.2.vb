@@ -251,4 +251,11 @@ Partial Public Class frmMenu
         mnujrgschmmaster.Enabled = False
     End Sub
 
+
+    Private Sub mnUser_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnUser.ItemClick
+        MainformDisplay()
+        frmUser.MdiParent = Me
+        frmUser.Show()
+        mnUser.Enabled = False
+    End Sub
 End Class

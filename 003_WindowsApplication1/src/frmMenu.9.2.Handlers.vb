@@ -142,14 +142,6 @@ Partial Public Class frmMenu
         mnuFormtrackerforreceipt.Enabled = False
     End Sub
 
-    Private Sub mnuhelpupdates_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuhelpupdates.ItemClick
-
-        ' This item is not disabled, so a repeated click calls Show on the same instance again.
-        MainformDisplay()
-        frmreleasenote.MdiParent = Me
-        frmreleasenote.Show()
-    End Sub
-
     Private Sub mnuldrefmast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldrefmast.ItemClick
 
         MainformDisplay()

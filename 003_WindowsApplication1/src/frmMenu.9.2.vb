@@ -190,4 +190,12 @@ Partial Public Class frmMenu
         mnucarryBrok.Enabled = False
     End Sub
 
+
+    Private Sub mnuhelpupdates_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuhelpupdates.ItemClick
+
+        ' This item is not disabled, so a repeated click calls Show on the same instance again.
+        MainformDisplay()
+        frmreleasenote.MdiParent = Me
+        frmreleasenote.Show()
+    End Sub
 End Class

@@ -710,4 +710,6 @@ Partial Public Class frmPledgePreference
         End Get
     End Property
 
+    ' Joined from frmPledgePreference.vb, the other version: the pledgee index that the CDSL (2) and NSDL (3) menu items set.
+    Public nPledgeindex As Integer
 End Class

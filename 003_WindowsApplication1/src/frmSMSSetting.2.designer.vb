@@ -41,8 +41,13 @@ Partial Class frmSMSSetting
 
     Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
 
+    Private Delegate Sub SettingEvent1Handler()
     Private Event SettingEvent1 As SettingEvent1Handler
+    Private Delegate Sub SettingEvent2Handler()
     Private Event SettingEvent2 As SettingEvent2Handler
+    Private Delegate Sub SettingEvent3Handler()
     Private Event SettingEvent3 As SettingEvent3Handler
 
+    ' Joined from frmSMSSetting.vb, the other version: the designer's component container.
+    Private components As System.ComponentModel.IContainer
 End Class

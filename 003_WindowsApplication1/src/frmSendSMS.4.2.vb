@@ -11,7 +11,7 @@ Partial Public Class frmSendSMS
     ''' Sends an SMS for every ticked client row and each ticked SMS type, then resends every ticked
     ''' log row. Each send is written to the message log.
     ''' </summary>
-    Private Sub frmSendSMS_frmSendSMS() Handles Me.aeb
+    Private Sub frmSendSMS_frmSendSMS() Handles Me.frmSendSMS
         Dim lc_SMSMessage As String = ""
         Dim lc_MobileNo As String
         Dim lc_CharBefore As String = ""

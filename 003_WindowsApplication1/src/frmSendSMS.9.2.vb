@@ -14,10 +14,10 @@ Partial Public Class frmSendSMS
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Private Delegate Sub frmExcelEventHandler()
-    Private Delegate Sub frmExitEventHandler()
-    Private Delegate Sub frmRefreshEventHandler()
-    Private Delegate Sub frmSendSMSEventHandler()
+    Public Delegate Sub frmExcelEventHandler()
+    Public Delegate Sub frmExitEventHandler()
+    Public Delegate Sub frmRefreshEventHandler()
+    Public Delegate Sub frmSendSMSEventHandler()
 
     ''' <summary>
     ''' One handler serves every listed field. A control added here also needs a Case below, and a

@@ -40,7 +40,7 @@ Partial Public Class frmUser
                 Dim lcFilename As String
                 ' The name is made of a "ccmrole" prefix, the formatted current time and the last
                 ' two characters of a random number.
-                lcFilename = "ccmrole" & Format(Now(), "HHMMSS") & Right(Rnd() * 10, 2) & ".csv"
+                lcFilename = "ccmrole" & Format(Now(), "HHMMSS") & Microsoft.VisualBasic.Right(Rnd() * 10, 2) & ".csv"
                 Dim lcLocalFile As String = "\" & lcFilename
 
 

@@ -9,15 +9,7 @@ Imports System.Linq
 Partial Public Class frmUser
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Delegate Sub frmAddEventHandler()
-    Private Delegate Sub frmBrowseEventHandler()
-    Private Delegate Sub frmDeleteEventHandler()
-    Private Delegate Sub frmEditEventHandler()
-    Private Delegate Sub frmExcelEventHandler()
-    Private Delegate Sub frmExitEventHandler()
-    Private Delegate Sub frmFindEventHandler()
-    Private Delegate Sub frmRefreshEventHandler()
-    Private Delegate Sub frmSaveEventHandler()
+    ' The toolbar's event delegates stand in frmUser.2.2.vb.
 
     Private Sub ctxtUserName_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtUserName.KeyDown, ccboUserLevel.KeyDown, ctxtSetRolesUserID.KeyDown, chkCCMAdminRole.KeyDown, ctxtReEnterPassword.KeyDown, ctxtPassword.KeyDown, chkResetPassword.KeyDown
         ' F1 opens a separate topic of the help file beside the executable for each field.

@@ -159,18 +159,6 @@ Partial Public Class frmMenu
         mnuImportBulkUID.Enabled = False
     End Sub
 
-    Private Sub mnuMyExcel_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuMyExcel.ItemClick
-        ' The spreadsheet form is created fresh on every click instead of using a default
-        ' instance.
-        Dim oExcel As FrmSpreadSheet
-        oExcel = New FrmSpreadSheet
-        oExcel.Text = "My Excel"
-        ' ShowDialog blocks this handler until the spreadsheet is closed, so the item needs no
-        ' disabling. A modal form cannot be an MDI child, which is why MdiParent is never set
-        ' here.
-        oExcel.ShowDialog(Me)
-    End Sub
-
     Private Sub mnuNSDLPOAmod_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
         Dim pnAction As String = "NSDLPOAmod"
         Dim pnReason As String = ""
@@ -429,13 +417,6 @@ Partial Public Class frmMenu
         frmDPRecovery.MdiParent = Me
         frmDPRecovery.Show()
         mnuDPRecoveryModule.Enabled = False
-    End Sub
-
-    Private Sub mnuSetDummyFields_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSetDummyFields.ItemClick
-        MainformDisplay()
-        frmSSLDummydisable.MdiParent = Me
-        frmSSLDummydisable.Show()
-        mnuSetDummyFields.Enabled = False
     End Sub
 
     Private Sub mnuSSLSMSFileExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSSLSMSFileExport.ItemClick

@@ -121,6 +121,8 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         Public Property LineStyle As Drawing2D.DashStyle
+        Public Property ToolTip As String
+        Public Property ToolTipTitle As String
     End Class
 
     ''' <summary>A panel; BorderStyle is the editors' border kind.</summary>
@@ -225,6 +227,7 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        Public Property ShowToolTips As Boolean = True
     End Class
 
     Public Class SimpleButtonImageOptions

@@ -505,6 +505,7 @@ Namespace DevExpress.XtraEditors
             MaskBox.WordWrap = Properties.WordWrap
             MaskBox.AcceptsTab = Properties.AcceptsTab
         End Sub
+        Public Property UseOptimizedRendering As Boolean
     End Class
 
     ''' <summary>A text editor with buttons beside it; a click raises ButtonClick.</summary>

@@ -89,6 +89,7 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent OpenLink(sender, e)
             Return e.Handled
         End Function
+        Public Property BrowserWindowStyle As ProcessWindowStyle
     End Class
 
     Public Class RepositoryItemMemoExEdit

@@ -571,6 +571,12 @@ Namespace DevExpress.XtraTreeList
 
     Public Delegate Sub FocusedNodeChangedEventHandler(sender As Object, e As FocusedNodeChangedEventArgs)
 
+    Public Enum DefaultNodeCheckBoxStyle
+        [Default]
+        Check
+        Radio
+    End Enum
+
     Public Class TreeListOptionsView
         Friend Owner As TreeList
         Private _checks As Boolean
@@ -584,11 +590,14 @@ Namespace DevExpress.XtraTreeList
                 If Owner IsNot Nothing Then Owner.CheckBoxes = value
             End Set
         End Property
+        Public Property CheckBoxStyle As DefaultNodeCheckBoxStyle
     End Class
 
     Public Class TreeListOptionsBehavior
         Public Property Editable As Boolean = True
         Public Property [ReadOnly] As Boolean
+        Public Property AllowIncrementalSearch As Boolean
+        Public Property EnableFiltering As Boolean
     End Class
 
     ''' <summary>A tree of rows on a TreeView: appended nodes, or a table arranged by KeyFieldName/ParentFieldName.</summary>
@@ -758,6 +767,12 @@ Namespace DevExpress.XtraTreeList
         Public Function GetAllCheckedNodes() As List(Of Nodes.TreeListNode)
             Return AllNodes().Where(Function(n) n.Checked).ToList()
         End Function
+        Public Property FocusedColumn As Columns.TreeListColumn
+        Public Property TreeLevelWidth As Integer
+        Public Property MinWidth As Integer
+        ' the nodes keep their order: sorting ends with nothing to redo
+        Public Sub EndSort()
+        End Sub
     End Class
 End Namespace
 

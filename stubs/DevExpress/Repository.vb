@@ -586,6 +586,7 @@ Namespace DevExpress.XtraEditors.Repository
 
         Friend Sub RaiseCheckedChanged(sender As Object)
             RaiseEvent CheckedChanged(sender, EventArgs.Empty)
+            RaiseEvent CheckStateChanged(sender, EventArgs.Empty)
         End Sub
 
         Public Overrides Function GetDisplayText(value As Object) As String
@@ -595,6 +596,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function CreateEditor() As BaseEdit
             Return New CheckEdit()
         End Function
+        ' the editor's check state changed (raised with CheckedChanged)
+        Public Event CheckStateChanged As EventHandler
     End Class
 
     Public Class RepositoryItemPictureEdit

@@ -68,6 +68,7 @@ Namespace DevExpress.Utils
         RightTop
         RightCenter
         RightBottom
+        Fixed
     End Enum
 
     Public Enum OptionsLayoutBase
