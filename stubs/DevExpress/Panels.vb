@@ -429,6 +429,9 @@ Namespace DevExpress.XtraTreeList.Nodes
 
         Public Sub SetValue(column As Object, value As Object)
             Values(Owner.FieldOf(column)) = value
+            ' a node made from a bound row writes the value back into that row
+            Dim bound = TryCast(Row, DataRowView)
+            If bound IsNot Nothing AndAlso bound.Row.Table.Columns.Contains(Owner.FieldOf(column)) Then bound(Owner.FieldOf(column)) = value
             Owner.ShowText(Me)
         End Sub
 
@@ -471,6 +474,9 @@ Namespace DevExpress.XtraTreeList.Nodes
         Public Sub ExpandAll()
             View.ExpandAll()
         End Sub
+
+        ' the data source's row the node shows (DataSource), Nothing for an appended node
+        Friend Row As Object
     End Class
 
     Public Class TreeListNodes
@@ -707,7 +713,7 @@ Namespace DevExpress.XtraTreeList
                     Dim byKey As New Dictionary(Of String, Nodes.TreeListNode)
                     Dim made As New List(Of Tuple(Of Nodes.TreeListNode, Object))
                     For Each r In rows
-                        Dim n As New Nodes.TreeListNode(Me)
+                        Dim n As New Nodes.TreeListNode(Me) With {.Row = r}
                         If typed IsNot Nothing Then
                             For Each p As PropertyDescriptor In typed.GetItemProperties(Nothing)
                                 n.Values(p.Name) = p.GetValue(r)

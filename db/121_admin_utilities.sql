@@ -1,0 +1,144 @@
+-- Administration and utilities (client screen group D-admin-utilities): the roles that the screens check,
+-- the procedures that create users, give roles and set each user's menu, and the tables the utility
+-- screens read and write.
+-- Users are database logins and roles database roles (dba_role_privs, 020_dictionary.sql), as in Oracle:
+-- the procedures create and grant them, so they run with their owner's rights (SECURITY DEFINER).
+-- The screens hand a procedure a CSV file by name and folder: the file they wrote and sent by FTP into the
+-- database's import folder (utl_file_dir of v$parameter); the procedure reads it there.
+-- Results are "99" and a message when done, another code and the reason otherwise.
+
+-- Logins are kept by the server, not the database: the users that frmUser made in an earlier database go with it.
+DO $$
+DECLARE r record;
+BEGIN
+  FOR r IN SELECT rolname FROM pg_roles WHERE shobj_description(oid, 'pg_authid') = 'user made by frmUser' LOOP
+    EXECUTE format('DROP ROLE %I', r.rolname);
+  END LOOP;
+END $$;
+
+-- Roles the screens check (Checkrole: a role named here needs a grant, or DBA/ADMIN), each on its menu row.
+INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, nmenuindex, croletype) VALUES
+(1, 'SMSSETTING', 'SMS Setting', 463, 'ADD'),
+(2, 'SENDSMS', 'Send SMS', 464, 'ADD'),
+(3, 'DOMAINNAME', 'Email Domain Master', 231, 'ADD'),
+(4, 'SETRESETMANDATORY', 'Set/Reset Mandatory Fields', 454, 'ADD'),
+(5, 'DISPLAYSETTING', 'Display Settings', 101, 'ADD'),
+(6, 'SETRESETMENU', 'Set Menu Level', 443, 'ADD'),
+(7, 'USERWISEROLESAVE', 'User Wise Role Save', 441, 'ADD');
+
+DO $$
+DECLARE r record;
+BEGIN
+  FOR r IN SELECT lower(crolecode) AS rolename FROM zensatro.tblcmroleslookup LOOP
+    IF NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = r.rolename) THEN
+      EXECUTE format('CREATE ROLE %I NOLOGIN', r.rolename);
+    END IF;
+    -- as the program's roles carry its tables' grants, a user holding one reads and writes them
+    EXECUTE format('GRANT USAGE ON SCHEMA zensatro TO %I', r.rolename);
+    EXECUTE format('GRANT ALL ON ALL TABLES IN SCHEMA zensatro TO %I', r.rolename);
+    EXECUTE format('GRANT ALL ON ALL SEQUENCES IN SCHEMA zensatro TO %I', r.rolename);
+    EXECUTE format('ALTER DEFAULT PRIVILEGES IN SCHEMA zensatro GRANT ALL ON TABLES TO %I', r.rolename);
+    EXECUTE format('ALTER DEFAULT PRIVILEGES IN SCHEMA zensatro GRANT ALL ON SEQUENCES TO %I', r.rolename);
+  END LOOP;
+END $$;
+
+-- The lines of a CSV file in the import folder, each split at its commas.
+CREATE FUNCTION zensatro.read_import_file(p_folder varchar, p_file varchar) RETURNS SETOF text[]
+LANGUAGE sql SECURITY DEFINER AS $$
+  SELECT string_to_array(line, ',')
+  FROM regexp_split_to_table(pg_read_file(rtrim(p_folder, '/') || '/' || ltrim(p_file, '/')), E'\r?\n') AS line
+  WHERE replace(line, ',', '') <> ''
+$$;
+
+-- frmUser: add (I), change (U) or delete (D) a user: its login, its user level row and the roles that the
+-- role file (code, description, Y/N) marks.
+CREATE PROCEDURE zensatro.sp_createuser(OUT oresult varchar, icuact varchar, icoperator varchar, iclevel varchar,
+    icadmin varchar, icpwdchange varchar, icpassword varchar, icimportfile varchar, icfiledirectory varchar,
+    icuserlock varchar, icuseremail varchar, icdesignation varchar, icunmaskdata varchar,
+    icbranchloginasho varchar, icmobileno varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lclogin varchar := lower(trim(icoperator));
+  lcop varchar := upper(trim(icoperator));
+  r text[];
+BEGIN
+  IF coalesce(lclogin, '') = '' THEN oresult := '98User name cannot be empty'; RETURN; END IF;
+  IF upper(icuact) = 'D' THEN
+    IF NOT EXISTS (SELECT 1 FROM zensatro.tbluserlevel WHERE upper(coperator) = lcop) THEN
+      oresult := '98User ' || lcop || ' does not exist'; RETURN;
+    END IF;
+    DELETE FROM zensatro.tbluserlevel WHERE upper(coperator) = lcop;
+    DELETE FROM zensatro.tblmenu WHERE upper(coperator) = lcop;
+    EXECUTE format('DROP ROLE IF EXISTS %I', lclogin);
+    oresult := '99User ' || lcop || ' Deleted Successfully'; RETURN;
+  END IF;
+  IF upper(icuact) = 'I' THEN
+    IF EXISTS (SELECT 1 FROM pg_roles WHERE rolname = lclogin) THEN
+      oresult := '98User ' || lcop || ' already exists'; RETURN;
+    END IF;
+    EXECUTE format('CREATE ROLE %I LOGIN PASSWORD %L', lclogin, icpassword);
+    EXECUTE format('COMMENT ON ROLE %I IS %L', lclogin, 'user made by frmUser');
+    INSERT INTO zensatro.tbluserlevel (coperator) VALUES (lcop);
+  ELSIF upper(icuact) = 'U' THEN
+    IF NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = lclogin) THEN
+      oresult := '98User ' || lcop || ' does not exist'; RETURN;
+    END IF;
+    IF icpwdchange = 'Y' THEN EXECUTE format('ALTER ROLE %I PASSWORD %L', lclogin, icpassword); END IF;
+  ELSE
+    oresult := '98Unknown action ' || coalesce(icuact, ''); RETURN;
+  END IF;
+  EXECUTE format('ALTER ROLE %s %s', quote_ident(lclogin), CASE WHEN icuserlock = 'Y' THEN 'NOLOGIN' ELSE 'LOGIN' END);
+  UPDATE zensatro.tbluserlevel SET cuserlevel = iclevel, cpassword = NULL, cuseremail = icuseremail,
+      cdesignation = icdesignation, cunmaskdata = icunmaskdata, cbranchloginasho = icbranchloginasho,
+      cmobilenumber = icmobileno
+  WHERE upper(coperator) = lcop;
+  IF icadmin = 'Y' THEN EXECUTE format('GRANT dba TO %I', lclogin);
+  ELSE EXECUTE format('REVOKE dba FROM %I', lclogin); END IF;
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledirectory, icimportfile) LOOP
+    IF EXISTS (SELECT 1 FROM pg_roles WHERE rolname = lower(trim(r[1]))) THEN
+      IF trim(r[3]) = 'Y' THEN EXECUTE format('GRANT %I TO %I', lower(trim(r[1])), lclogin);
+      ELSE EXECUTE format('REVOKE %I FROM %I', lower(trim(r[1])), lclogin); END IF;
+    END IF;
+  END LOOP;
+  oresult := '99User ' || lcop || ' Saved Successfully';
+END $$;
+
+-- FrmUserRole: give the role icrole to the operators that the file (operator, Y/N) marks Y, take it from
+-- those marked N.
+CREATE PROCEDURE zensatro.sp_userwiserole(OUT oresult varchar, icuact varchar, icrole varchar,
+    icimportfile varchar, icfiledirectory varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[];
+BEGIN
+  IF NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = lower(trim(icrole))) THEN
+    oresult := '98Role ' || coalesce(icrole, '') || ' does not exist'; RETURN;
+  END IF;
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledirectory, icimportfile) LOOP
+    IF EXISTS (SELECT 1 FROM pg_roles WHERE rolname = lower(trim(r[1])) AND rolcanlogin) THEN
+      IF trim(r[2]) = 'Y' THEN EXECUTE format('GRANT %I TO %I', lower(trim(icrole)), lower(trim(r[1])));
+      ELSE EXECUTE format('REVOKE %I FROM %I', lower(trim(icrole)), lower(trim(r[1]))); END IF;
+    END IF;
+  END LOOP;
+  oresult := '99Roles Saved Successfully';
+END $$;
+
+-- frmUserMenuLevel: each line (caption, restrict Y/N, control name, menu index, menu level, company,
+-- operator) sets that operator's row of that menu; a row with restrict N shows the item at the operator's login.
+CREATE PROCEDURE zensatro.sp_userwisemenusave(OUT oresult varchar, iuact varchar, icfilename varchar,
+    icfiledirectory varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[];
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledirectory, icfilename) LOOP
+    DELETE FROM zensatro.tblmenu WHERE upper(coperator) = upper(trim(r[7])) AND nmenuindex = trim(r[4])::numeric;
+    INSERT INTO zensatro.tblmenu (coperator, ccompcd, nmenuindex, ccontrolname, ccaptionprompt, cmenulevel,
+        crestrict, ccansetquicklaunch)
+    VALUES (upper(trim(r[7])), trim(r[6]), trim(r[4])::numeric, trim(r[3]), trim(r[1]), trim(r[5]),
+        upper(trim(r[2])), 'N');
+  END LOOP;
+  oresult := '99Menu Rights Saved Successfully';
+END $$;
+
+-- The FTP host (Company Parameter) that the screens send their files to: this machine; an FTP server on port
+-- 2121 that stores them in the import folder (/tmp/ccm/utl_file) completes the route.
+UPDATE zensatro.tblparameter SET chostname = 'ftp://127.0.0.1/', nportnumber = 2121, cloginuser = 'ccm', cloginpassword = 'ccm';

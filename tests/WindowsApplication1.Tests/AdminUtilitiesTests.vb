@@ -1,0 +1,183 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The administration and utility screens (group D-admin-utilities) as frmMenu opens them after an HO login,
+' against the local database (db/start.sh, db/121_admin_utilities.sql). The screens send their files by FTP to
+' the parameter's host (ftp://127.0.0.1:2121/), which puts them into the database's import folder; here a
+' small receiver does that. Needs an X display.
+Public Class AdminUtilitiesTests
+    Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+    Private Const ImportFolder As String = "/tmp/ccm/utl_file"
+
+    Private Shared Function Member(target As Object, name As String) As Object
+        Dim t = target.GetType()
+        Dim p = t.GetProperty(name, Hidden)
+        If p IsNot Nothing Then Return p.GetValue(target)
+        Return t.GetField(name, Hidden).GetValue(target)
+    End Function
+
+    ''' <summary>Logs the user in (HO) through frmLogin's own code and opens a new frmMenu for it.</summary>
+    Private Shared Function LoggedInMenu(user As String, password As String) As WindowsApplication1.frmMenu
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            Dim shown = LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, user, password) AndAlso login.AfterConnectValidate())
+            Assert.True(ok, String.Join(" | ", shown))
+        End Using
+        Dim menu As New WindowsApplication1.frmMenu()
+        LoginTests.Answering(Sub() menu.Show())
+        Return menu
+    End Function
+
+    ''' <summary>Runs the action answering Yes to each question the program asks; gives the texts it showed.</summary>
+    Private Shared Function AnsweringYes(action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   ' Mono's message box draws its text, which it holds in msgbox_text.
+                                   Dim text = f.GetType().GetField("msgbox_text", Hidden)
+                                   shown.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                   Dim yes = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                   If yes IsNot Nothing Then yes.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    Private Shared Iterator Function AllControls(c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each x In AllControls(child)
+                Yield x
+            Next
+        Next
+    End Function
+
+    ''' <summary>Clicks a menu item of frmMenu and gives the screen it opened.</summary>
+    Private Shared Function Open(Of T As Form)(menu As WindowsApplication1.frmMenu, item As String) As T
+        Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
+        Application.DoEvents()
+        Return menu.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>Clicks the screen's toolbar button with this name (LDToolBar's buttons on its BarManager).</summary>
+    Private Shared Sub Toolbar(screen As Form, name As String)
+        Dim manager = CType(Member(screen, "brMainMenu"), DevExpress.XtraBars.BarManager)
+        manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
+    End Sub
+
+    ''' <summary>An FTP server on 127.0.0.1:2121 that stores each uploaded file in the import folder.</summary>
+    Private NotInheritable Class FtpReceiver
+        Implements IDisposable
+        Private ReadOnly _listener As New TcpListener(IPAddress.Loopback, 2121)
+        Public ReadOnly Received As New List(Of String)
+
+        Public Sub New()
+            Directory.CreateDirectory(ImportFolder)
+            _listener.Start()
+            _listener.BeginAcceptTcpClient(AddressOf Accepted, Nothing)
+        End Sub
+
+        Private Sub Accepted(ar As IAsyncResult)
+            Dim conn As TcpClient
+            Try
+                conn = _listener.EndAcceptTcpClient(ar)
+            Catch ex As ObjectDisposedException
+                Return
+            End Try
+            _listener.BeginAcceptTcpClient(AddressOf Accepted, Nothing)
+            Using reader As New StreamReader(conn.GetStream()), writer As New StreamWriter(conn.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                Dim data As TcpListener = Nothing
+                writer.WriteLine("220 ready")
+                Do
+                    Dim line = reader.ReadLine()
+                    If line Is Nothing Then Exit Do
+                    Dim verb = line.Split(" "c)(0).ToUpperInvariant()
+                    Dim arg = If(line.Length > verb.Length, line.Substring(verb.Length + 1), "")
+                    Select Case verb
+                        Case "USER" : writer.WriteLine("331 password")
+                        Case "PASS" : writer.WriteLine("230 logged in")
+                        Case "PWD" : writer.WriteLine("257 ""/""")
+                        Case "PASV", "EPSV"
+                            data = New TcpListener(IPAddress.Loopback, 0)
+                            data.Start()
+                            Dim port = CType(data.LocalEndpoint, IPEndPoint).Port
+                            writer.WriteLine(If(verb = "PASV", String.Format("227 Entering Passive Mode (127,0,0,1,{0},{1})", port \ 256, port Mod 256), String.Format("229 Entering Extended Passive Mode (|||{0}|)", port)))
+                        Case "STOR"
+                            writer.WriteLine("150 sending")
+                            Using upload = data.AcceptTcpClient(), file As New FileStream(Path.Combine(ImportFolder, Path.GetFileName(arg)), FileMode.Create)
+                                upload.GetStream().CopyTo(file)
+                            End Using
+                            data.Stop()
+                            SyncLock Received
+                                Received.Add(Path.GetFileName(arg))
+                            End SyncLock
+                            writer.WriteLine("226 stored")
+                        Case "QUIT" : writer.WriteLine("221 bye") : Exit Do
+                        Case Else : writer.WriteLine("200 ok")
+                    End Select
+                Loop
+            End Using
+            conn.Close()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _listener.Stop()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub UserCreatedWithMenuRightsSeesJustTheGrantedItems()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                ' Create User: a new user with the SMS Setting role ticked.
+                Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
+                LoginTests.Answering(Sub() Toolbar(user, "Add"))
+                CType(Member(user, "ctxtUserName"), Control).Text = "H21USER"
+                CType(Member(user, "ccboUserLevel"), Control).Text = "U"
+                CType(Member(user, "ctxtPassword"), Control).Text = "Pass1234"
+                CType(Member(user, "ctxtReEnterPassword"), Control).Text = "Pass1234"
+                CType(Member(user, "ctxtuseremail"), Control).Text = "h21user@ccm.example.com"
+                CType(Member(user, "chkCCMAdminRole"), DevExpress.XtraEditors.CheckEdit).Checked = False
+                Dim roles = CType(Member(user, "moRolesLookUp"), DataTable)
+                roles.Select("CROLECODE = 'SMSSETTING'").Single()("NSELECTED") = 1
+                Dim saved = AnsweringYes(Sub() Toolbar(user, "Save"))
+                Assert.Contains(saved, Function(s) s.Contains("Saved Successfully"))
+                Assert.Contains("ccmroleole.csv", ftp.Received)
+
+                ' Userwise Menu Setting: SMS Setting shown to every user (restrict N).
+                Dim level = Open(Of WindowsApplication1.frmUserMenuLevel)(menu, "mnuUserMenuSetting")
+                CType(Member(level, "cmdEdit"), Button).PerformClick()
+                Dim tree = CType(Member(level, "tlMenuRights"), DevExpress.XtraTreeList.TreeList)
+                tree.FindNodeByFieldValue("Controlname", "mnuSMSSetting").CheckState = CheckState.Checked
+                saved = AnsweringYes(Sub() CType(Member(level, "cmdSave"), Button).PerformClick())
+                Assert.Contains(saved, Function(s) s.Contains("Menu Rights Saved Successfully"))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+
+            ' The new user logs in and sees SMS Setting, and not Create User.
+            Dim own = LoggedInMenu("H21USER", "Pass1234")
+            Try
+                Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Always, CType(Member(own, "mnuSMSSetting"), DevExpress.XtraBars.BarItem).Visibility)
+                Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, CType(Member(own, "mnUser"), DevExpress.XtraBars.BarItem).Visibility)
+            Finally
+                own.Dispose()
+            End Try
+        End Using
+    End Sub
+End Class
