@@ -180,4 +180,76 @@ Public Class AdminUtilitiesTests
             End Try
         End Using
     End Sub
+    <Theory>
+    <InlineData("mnUser", "frmUser")>
+    <InlineData("mnuuserrole", "FrmUserRole")>
+    <InlineData("mnuUserMenuSetting", "frmUserMenuLevel")>
+    <InlineData("mnumandatory", "FrmSetMandatory")>
+    <InlineData("mnuResetDisplay", "frmReset")>
+    <InlineData("mnuDomainname", "FrmDomainName")>
+    <InlineData("mnuDishonorExport", "frmDishonorEntry")>
+    <InlineData("mnucdslpledgeemaster", "frmPledgePreference")>
+    <InlineData("mnunsdlpledgeemaster", "frmPledgePreference")>
+    <InlineData("mnuforminventory", "frmFormInventory")>
+    <InlineData("mnuSMSSetting", "frmSMSSetting")>
+    <InlineData("mnuSendSMS", "frmSendSMS")>
+    <InlineData("mnuAutoSMSsetting", "frmAutosmsmailsetting")>
+    <InlineData("mnuhelpupdates", "frmreleasenote")>
+    <InlineData("mnucheckupdates", "frmCheckUpdates")>
+    <InlineData("mnuSetDummyFields", "frmSSLDummydisable")>
+    Public Sub MenuItemOpensItsScreen(item As String, screen As String)
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
+            Application.DoEvents()
+            Dim opened = menu.MdiChildren.Where(Function(f) f.GetType().Name = screen).ToList()
+            Assert.Equal(1, opened.Count)
+            Assert.True(opened(0).Visible)
+            Assert.False(CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled AndAlso item <> "mnuhelpupdates" AndAlso item <> "mnuResetDisplay")
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DomainNameIsAddedFoundAgainAndDeleted()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim domain = Open(Of WindowsApplication1.FrmDomainName)(menu, "mnuDomainname")
+            Dim box = CType(Member(domain, "ctxtDomainname"), Control)
+            LoginTests.Answering(Sub() Toolbar(domain, "Add"))
+            box.Text = "h21.example.com"
+            Assert.Contains("Records Inserted Successfully", AnsweringYes(Sub() Toolbar(domain, "Save")))
+            ' The same name again is refused.
+            LoginTests.Answering(Sub() Toolbar(domain, "Add"))
+            box.Text = "h21.example.com"
+            Assert.Contains("Domain Name is already exist ", AnsweringYes(Sub() Toolbar(domain, "Save")))
+            box.Text = "h21.example.com"
+            Assert.Contains("Records deleted Successfully", AnsweringYes(Sub() Toolbar(domain, "Delete")))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UserWithoutANameIsRefusedWithTheScreensMessage()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
+            LoginTests.Answering(Sub() Toolbar(user, "Add"))
+            CType(Member(user, "ctxtUserName"), Control).Text = ""
+            Assert.Equal({"User Name cannot be Empty "}, AnsweringYes(Sub() Toolbar(user, "Save")))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
 End Class
