@@ -30,9 +30,9 @@ DO $$
 DECLARE r record;
 BEGIN
   FOR r IN SELECT lower(crolecode) AS rolename FROM zensatro.tblcmroleslookup LOOP
-    IF NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = r.rolename) THEN
-      EXECUTE format('CREATE ROLE %I NOLOGIN', r.rolename);
-    END IF;
+    -- made afresh, as the database is: no grant of an earlier database stays
+    EXECUTE format('DROP ROLE IF EXISTS %I', r.rolename);
+    EXECUTE format('CREATE ROLE %I NOLOGIN', r.rolename);
     -- as the program's roles carry its tables' grants, a user holding one reads and writes them
     EXECUTE format('GRANT USAGE ON SCHEMA zensatro TO %I', r.rolename);
     EXECUTE format('GRANT ALL ON ALL TABLES IN SCHEMA zensatro TO %I', r.rolename);
@@ -42,11 +42,12 @@ BEGIN
   END LOOP;
 END $$;
 
--- The lines of a CSV file in the import folder, each split at its commas.
+-- The lines of a CSV file in the import folder, each split at its commas (the byte-order mark that the
+-- client's default encoding writes first is dropped).
 CREATE FUNCTION zensatro.read_import_file(p_folder varchar, p_file varchar) RETURNS SETOF text[]
 LANGUAGE sql SECURITY DEFINER AS $$
   SELECT string_to_array(line, ',')
-  FROM regexp_split_to_table(pg_read_file(rtrim(p_folder, '/') || '/' || ltrim(p_file, '/')), E'\r?\n') AS line
+  FROM regexp_split_to_table(replace(pg_read_file(rtrim(p_folder, '/') || '/' || ltrim(p_file, '/')), U&'\FEFF', ''), E'\r?\n') AS line
   WHERE replace(line, ',', '') <> ''
 $$;
 

@@ -252,4 +252,29 @@ Public Class AdminUtilitiesTests
             menu.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub RoleGivenInUserwiseRolesIsReadBackAsGranted()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim role = Open(Of WindowsApplication1.FrmUserRole)(menu, "mnuuserrole")
+                Dim pick = CType(Member(role, "leUserRole"), DevExpress.XtraEditors.LookUpEdit)
+                pick.EditValue = "SENDSMS"
+                Dim granted = Function() CInt(CType(Member(role, "mouserrole"), DataTable).Select("coperator = 'CCMADMIN'").Single()("NSELECTED"))
+                Assert.Equal(0, granted())
+                LoginTests.Answering(Sub() Toolbar(role, "Edit"))
+                CType(Member(role, "mouserrole"), DataTable).Select("coperator = 'CCMADMIN'").Single()("NSELECTED") = 1
+                Assert.Contains("Roles Saved Successfully", AnsweringYes(Sub() Toolbar(role, "Save")))
+                Assert.Contains("UserRole.csv", ftp.Received)
+                pick.EditValue = Nothing
+                pick.EditValue = "SENDSMS"
+                Assert.Equal(1, granted())
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
 End Class
