@@ -121,7 +121,7 @@ Namespace DevExpress.XtraEditors.Controls
             If Not String.IsNullOrEmpty(Caption) Then Return Caption
             Select Case Kind
                 Case ButtonPredefines.Ellipsis : Return "..."
-                Case ButtonPredefines.Combo, ButtonPredefines.Down, ButtonPredefines.DropDown : Return "v"
+                Case ButtonPredefines.Combo, ButtonPredefines.Down, ButtonPredefines.DropDown, ButtonPredefines.[Default] : Return "v"
                 Case ButtonPredefines.Close, ButtonPredefines.Delete, ButtonPredefines.Clear : Return "x"
                 Case ButtonPredefines.Plus, ButtonPredefines.SpinUp, ButtonPredefines.Up : Return "+"
                 Case ButtonPredefines.Minus, ButtonPredefines.SpinDown : Return "-"

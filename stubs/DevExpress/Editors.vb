@@ -591,7 +591,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnButtonClick(e As ButtonPressedEventArgs)
             Select Case e.Button.Kind
-                Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down
+                Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down, ButtonPredefines.[Default]
                     If IsPopupOpen Then ClosePopup() Else ShowPopup()
             End Select
         End Sub

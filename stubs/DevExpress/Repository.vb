@@ -153,7 +153,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        Public Overridable Sub EndInit() Implements ISupportInitialize.EndInit
             OnChanged()
         End Sub
 
@@ -282,8 +282,16 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event CloseUp As CloseUpEventHandler
         Public Event Popup As EventHandler
 
+        Private ReadOnly _dropButton As New EditorButton(ButtonPredefines.Combo)
+
         Public Sub New()
-            Buttons.Add(New EditorButton(ButtonPredefines.Combo))
+            Buttons.Add(_dropButton)
+        End Sub
+
+        ''' <summary>A designer adds the editor's buttons (its drop button among them) before EndInit: they take the place of the one the constructor adds.</summary>
+        Public Overrides Sub EndInit()
+            If Buttons.Count > 1 Then Buttons.Remove(_dropButton)
+            MyBase.EndInit()
         End Sub
 
         Friend Function RaiseQueryPopUp(sender As Object) As Boolean
