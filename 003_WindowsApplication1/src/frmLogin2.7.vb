@@ -556,6 +556,7 @@ Partial Public Class frmLogin
 
                     Me.Close()
                     frmRelogin.Close()
+                    WaitForm.Instance.Visible = False
                     Return True
                 Else
                     If Val(lcprConnection) < 2.8 Then
