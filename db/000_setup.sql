@@ -13,9 +13,9 @@ BEGIN
   IF NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = 'dba') THEN CREATE ROLE dba NOLOGIN; END IF;
   IF NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = 'ccmadmin') THEN CREATE ROLE ccmadmin LOGIN; END IF;
 END $$;
--- The seeded user CCMADMIN, password Ccm12345 (Oracle user names are not case-sensitive; the stand-in
--- logs in with the name in lower case).
-ALTER ROLE ccmadmin LOGIN PASSWORD 'Ccm12345';
+-- The seeded user CCMADMIN, password Ccm12345: Oracle user names are not case-sensitive and, as the screens
+-- that check a password take it (lower case), neither are logons; the stand-in logs in with both in lower case.
+ALTER ROLE ccmadmin LOGIN PASSWORD 'ccm12345';
 GRANT dba TO ccmadmin;
 
 GRANT USAGE ON SCHEMA zensatro TO dba;

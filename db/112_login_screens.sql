@@ -6,6 +6,6 @@ CREATE OR REPLACE PROCEDURE zensatro.sp_changepassword(OUT oresult varchar, IN i
     IN icoldpassword varchar, IN icnewpassword varchar)
 LANGUAGE plpgsql AS $$
 BEGIN
-  EXECUTE format('ALTER ROLE %I PASSWORD %L', lower(trim(icoption)), icnewpassword);
+  EXECUTE format('ALTER ROLE %I PASSWORD %L', lower(trim(icoption)), lower(icnewpassword));
   oresult := '99Password Changed Successfully';
 END $$;

@@ -77,14 +77,14 @@ BEGIN
     IF EXISTS (SELECT 1 FROM pg_roles WHERE rolname = lclogin) THEN
       oresult := '98User ' || lcop || ' already exists'; RETURN;
     END IF;
-    EXECUTE format('CREATE ROLE %I LOGIN PASSWORD %L', lclogin, icpassword);
+    EXECUTE format('CREATE ROLE %I LOGIN PASSWORD %L', lclogin, lower(icpassword));
     EXECUTE format('COMMENT ON ROLE %I IS %L', lclogin, 'user made by frmUser');
     INSERT INTO zensatro.tbluserlevel (coperator) VALUES (lcop);
   ELSIF upper(icuact) = 'U' THEN
     IF NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = lclogin) THEN
       oresult := '98User ' || lcop || ' does not exist'; RETURN;
     END IF;
-    IF icpwdchange = 'Y' THEN EXECUTE format('ALTER ROLE %I PASSWORD %L', lclogin, icpassword); END IF;
+    IF icpwdchange = 'Y' THEN EXECUTE format('ALTER ROLE %I PASSWORD %L', lclogin, lower(icpassword)); END IF;
   ELSE
     oresult := '98Unknown action ' || coalesce(icuact, ''); RETURN;
   END IF;

@@ -52,7 +52,9 @@ Namespace Oracle.ManagedDataAccess.Client
             If ora.TryGetValue("data source", value) Then _dataSource = CStr(value)
             ' Oracle user names are not case-sensitive; PostgreSQL keeps unquoted names in lower case.
             If ora.TryGetValue("user id", value) Then pg.Username = CStr(value).Trim().ToLowerInvariant()
-            If ora.TryGetValue("password", value) Then pg.Password = CStr(value)
+            ' Logons are not case-sensitive either (the screens lower-case the passwords they check: FrmChangePswd,
+            ' frmRelogin); db/ keeps every password in lower case.
+            If ora.TryGetValue("password", value) Then pg.Password = CStr(value).ToLowerInvariant()
             If ora.TryGetValue("pooling", value) Then pg.Pooling = Convert.ToBoolean(value)
             If ora.TryGetValue("connection timeout", value) Then pg.Timeout = Math.Max(1, Math.Min(1024, CInt(value)))
             Return pg.ConnectionString
