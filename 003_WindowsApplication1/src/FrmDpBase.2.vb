@@ -135,7 +135,8 @@ Public Class FrmDpBase
             ' before the data is bound.
             CObj(Me).grconFirmDetails.ForceInitialize()
             LoadLayoutGrvFirm()
-            CObj(Me).grconFirmDetails.DataSource = ldtFirm.AsDataView()
+            ' A new view over the firm table, as AsDataView gives (Mono's DataSetExtensions does not build one).
+            CObj(Me).grconFirmDetails.DataSource = New DataView(ldtFirm)
             Dim lgrVwFirm As DevExpress.XtraGrid.Views.Grid.GridView = CType(TryCast(CObj(Me).grconFirmDetails, DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
             ' Inserted at position 0 so this descending sort on the first column comes before any
             ' sort kept in the layout.

@@ -816,6 +816,18 @@ Namespace DevExpress.XtraEditors
             Return EditValue
         End Function
 
+        ''' <summary>A text set by code picks the row that shows it, as choosing it from the list does.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+                Dim key = If(String.IsNullOrEmpty(value), Nothing, Properties.GetKeyValueByDisplayText(value))
+                If key IsNot Nothing Then EditValue = key
+            End Set
+        End Property
+
         ''' <summary>The data row of the current value.</summary>
         Public Function GetSelectedDataRow() As Object
             Return Properties.GetRowByKeyValue(EditValue)

@@ -1115,8 +1115,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
             SaveLayoutToStream(stream)
         End Sub
 
+        ''' <summary>Restores the layout the stream holds; a stream that holds no layout (no XML) leaves the columns as they are.</summary>
         Public Sub RestoreLayoutFromStream(stream As IO.Stream)
             If stream Is Nothing Then Return
+            Dim first = stream.ReadByte()
+            While first = 32 OrElse first = 9 OrElse first = 10 OrElse first = 13 OrElse first = &HEF OrElse first = &HBB OrElse first = &HBF
+                first = stream.ReadByte()
+            End While
+            If first <> AscW("<"c) Then Return
+            stream.Seek(-1, IO.SeekOrigin.Current)
             Dim t As New DataTable()
             t.ReadXml(stream)
             ApplyLayout(t)

@@ -29,16 +29,72 @@ Public Class LdOtherMastersTests
 
     ''' <summary>Clicks a menu item of frmMenu and gives the screen it opened, with the messages shown on the way.</summary>
     Private Shared Function Open(menu As WindowsApplication1.frmMenu, item As String, ByRef shown As List(Of String)) As Form
-        shown = LoginTests.Answering(Sub()
-                                         CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick()
-                                         Application.DoEvents()
-                                     End Sub)
+        shown = Answering(Sub()
+                              CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick()
+                              Application.DoEvents()
+                          End Sub)
         Return menu.MdiChildren.Last()
     End Function
 
+    ''' <summary>Runs the action, answering each message box it shows with the first of these buttons (by its text,
+    ''' e.g. "Yes") that the box offers, else closing it; gives each box's caption and text.</summary>
+    Private Shared Function Answering(action As Action, ParamArray answers As String()) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   Dim all = AllControls(f).ToList()
+                                   Dim text = f.GetType().GetField("msgbox_text", Hidden)
+                                   shown.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
+                                   Dim button = all.OfType(Of Button).FirstOrDefault(Function(b) answers.Contains(b.Text.Replace("&", "")))
+                                   If button IsNot Nothing Then button.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    Private Shared Iterator Function AllControls(parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each d In AllControls(c)
+                Yield d
+            Next
+        Next
+    End Function
+
+    ''' <summary>Clicks the screen's toolbar button with this name (LDToolBar names each button by its caption).</summary>
+    Private Shared Function Toolbar(screen As Form, manager As String, name As String, ParamArray answers As String()) As List(Of String)
+        Dim bar = CType(Member(screen, manager), DevExpress.XtraBars.BarManager)
+        Return Answering(Sub()
+                             bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
+                             Application.DoEvents()
+                         End Sub, answers)
+    End Function
+
+    ''' <summary>The first value the query gives, read as the program reads its tables (ModDataCall.LD_DataTable).</summary>
+    Private Shared Function Scalar(sql As String) As Object
+        Dim program = GetType(WindowsApplication1.frmLogin).Assembly
+        Dim g = program.GetType("WindowsApplication1.generalmodule")
+        Dim err As String = ""
+        Dim args As Object() = {sql, g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), err}
+        Dim table As DataTable = program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, args)
+        Return table.Rows(0)(0)
+    End Function
+
+    ''' <summary>Closes the screens the test opened and enables their menu items again, as each screen's Exit does.</summary>
     Private Shared Sub CloseAll(menu As WindowsApplication1.frmMenu)
         For Each f In menu.MdiChildren
             f.Dispose()
+        Next
+        For Each item In {"mnuLdCategoryMaster", "mnuLdChequeBookMaster", "mnuCommoditymaster", "mnuLDcustodianmast", "mnuldPrefixNumbermast",
+                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance"}
+            CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
         Next
     End Sub
 
@@ -58,7 +114,33 @@ Public Class LdOtherMastersTests
             Dim shown As List(Of String) = Nothing
             Dim opened = Open(menu, item, shown)
             Assert.True(opened.GetType().Name = screen AndAlso opened.Visible, String.Join(" | ", shown))
-            Assert.Empty(shown)
+            Assert.True(shown.Count = 0, String.Join(" | ", shown))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CommodityMasterAddsFindsAndDeletesAnItem()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuCommoditymaster", Nothing)
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "leExchange").EditValue = "MCX"
+            Member(screen, "ctxtCommodityitem").Text = "gold"
+            Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.Equal(1L, CLng(Scalar("select count(*) from tblcommodityitem where cexchangecode = 'MCX' and ccommodityitem = 'GOLD'")))
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "leExchange").EditValue = "MCX"
+            Member(screen, "ctxtCommodityitem").Text = "GOLD"
+            Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Details already Exist"))
+            CloseAll(menu)
+
+            ' Opened again, the screen shows the saved item, which its Delete removes.
+            screen = Open(menu, "mnuCommoditymaster", Nothing)
+            Assert.Equal("GOLD", Member(screen, "ctxtCommodityitem").Text)
+            Dim deleted = Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
+            Assert.True(0L = CLng(Scalar("select count(*) from tblcommodityitem")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try

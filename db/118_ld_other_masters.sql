@@ -1,0 +1,234 @@
+-- Data of the L&D other masters (group B-LD-other-masters): their tables, the procedures their Save and Delete
+-- call (each answers "99" and its message on success), and the exchanges, accounts and book groups their lookups
+-- list. The screens name these tables over the database link @CMLDLINK, which the Oracle stand-in drops.
+
+-- Exchanges (the exchange lookups) and the L&D account master: banks (fibstype "Bank ...") and terminals (ctermcode).
+CREATE TABLE IF NOT EXISTS zensatro.exchange (code varchar(10), cexchangename varchar(100));
+INSERT INTO zensatro.exchange VALUES ('NSE', 'NATIONAL STOCK EXCHANGE'), ('BSE', 'BOMBAY STOCK EXCHANGE'), ('MCX', 'MULTI COMMODITY EXCHANGE');
+CREATE TABLE IF NOT EXISTS zensatro.ldfibs (
+    firmnumber varchar(10), oowncode varchar(20), fibsacct varchar(100), fibstype varchar(30), ctermcode varchar(20), cbranchcode varchar(20)
+);
+INSERT INTO zensatro.ldfibs VALUES
+    ('1', 'HDFC01', 'HDFC BANK CURRENT ACCOUNT', 'Bank Account', NULL, 'HO'),
+    ('1', 'T001', 'TERMINAL ONE', 'Client', 'T001', 'HO');
+
+-- Commodity Master: the commodity items of each exchange.
+CREATE TABLE IF NOT EXISTS zensatro.tblcommodityitem (cexchangecode varchar(10), ccommodityitem varchar(100));
+CREATE OR REPLACE PROCEDURE zensatro.sp_commodityitemaster(OUT oresult varchar, IN icuact varchar, IN icexchange varchar,
+    IN iccommodityitem varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'D' THEN
+    DELETE FROM zensatro.tblcommodityitem WHERE cexchangecode = icexchange AND upper(trim(ccommodityitem)) = upper(trim(iccommodityitem));
+    oresult := '99Commodity Item Deleted';
+  ELSE
+    INSERT INTO zensatro.tblcommodityitem VALUES (icexchange, upper(trim(iccommodityitem)));
+    oresult := '99Commodity Item Saved';
+  END IF;
+END $$;
+
+-- Firm lists as the screens send them ("1, 2" from a checked combo, "1~2" from FrmDpBase's Firms): one firm a row.
+CREATE OR REPLACE FUNCTION zensatro.ld_firmlist(firms varchar) RETURNS SETOF varchar
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT trim(f) FROM regexp_split_to_table(coalesce(firms, ''), '[,~]') AS f WHERE trim(f) <> ''
+$$;
+
+-- Custodian Master: the participant (custodian) of a firm on an exchange, its terminal and institution.
+CREATE TABLE IF NOT EXISTS zensatro.tblcustodian (
+    cfirmnumber varchar(10), cexchcode varchar(10), ccustodian varchar(20), cterminalcode varchar(20),
+    ccustodiancode varchar(20), ccustodianname varchar(100)
+);
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldcustodian(OUT oresult varchar, IN icfirmnumber varchar, IN icexchcode varchar,
+    IN iccustodian varchar, IN icterminalcode varchar, IN iccustodiancode varchar, IN iccustodianname varchar, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    INSERT INTO zensatro.tblcustodian
+      SELECT f, icexchcode, iccustodian, icterminalcode, iccustodiancode, iccustodianname FROM zensatro.ld_firmlist(icfirmnumber) f;
+    oresult := '99Custodian Saved';
+  ELSIF icuact = 'U' THEN
+    UPDATE zensatro.tblcustodian SET cterminalcode = icterminalcode, ccustodiancode = iccustodiancode, ccustodianname = iccustodianname
+     WHERE cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber)) AND cexchcode = icexchcode AND ccustodian = iccustodian;
+    oresult := '99Custodian Updated';
+  ELSIF icuact = 'D' THEN
+    DELETE FROM zensatro.tblcustodian
+     WHERE cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber)) AND cexchcode = icexchcode AND ccustodian = iccustodian;
+    oresult := '99Custodian Deleted';
+  ELSE
+    oresult := '-20001:Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;
+
+-- Risk Profile Master: the hair-cut levels of a risk code, per firm.
+CREATE TABLE IF NOT EXISTS zensatro.tblriskprofile (
+    cfirmnumber varchar(10), nriskprofilecode numeric, nfinancialyear numeric,
+    nbhaircutlevel1 numeric, nbhaircutlevel2 numeric, nbhaircutlevel3 numeric,
+    nahaircutlevel1 numeric, nahaircutlevel2 numeric, nahaircutlevel3 numeric
+);
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldriskprofilemast(OUT oresult varchar, IN icfirmnumber varchar, IN infinancialyear numeric,
+    IN inriskprofilecode numeric, IN inbhaircutlevel1 numeric, IN inbhaircutlevel2 numeric, IN inbhaircutlevel3 numeric,
+    IN inahaircutlevel1 numeric, IN inahaircutlevel2 numeric, IN inahaircutlevel3 numeric, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.tblriskprofile WHERE nriskprofilecode = inriskprofilecode
+                AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber))) THEN
+      oresult := '-20001:Risk Code already exists for this Firm';
+      RETURN;
+    END IF;
+    INSERT INTO zensatro.tblriskprofile
+      SELECT f, inriskprofilecode, infinancialyear, inbhaircutlevel1, inbhaircutlevel2, inbhaircutlevel3,
+             inahaircutlevel1, inahaircutlevel2, inahaircutlevel3 FROM zensatro.ld_firmlist(icfirmnumber) f;
+    oresult := '99Risk Profile Saved';
+  ELSIF icuact = 'U' THEN
+    UPDATE zensatro.tblriskprofile SET nbhaircutlevel1 = inbhaircutlevel1, nbhaircutlevel2 = inbhaircutlevel2,
+           nbhaircutlevel3 = inbhaircutlevel3, nahaircutlevel1 = inahaircutlevel1, nahaircutlevel2 = inahaircutlevel2,
+           nahaircutlevel3 = inahaircutlevel3
+     WHERE nriskprofilecode = inriskprofilecode AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99Risk Profile Updated';
+  ELSIF icuact = 'D' THEN
+    DELETE FROM zensatro.tblriskprofile
+     WHERE nriskprofilecode = inriskprofilecode AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99Risk Profile Deleted';
+  ELSE
+    oresult := '-20001:Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;
+
+-- Prefix Number Master: the bill, delivery and contract prefixes of an exchange's book type and settlement (schema
+-- ldbo), the book groups it offers and the settlements its search lists.
+CREATE SCHEMA IF NOT EXISTS ldbo;
+GRANT USAGE ON SCHEMA ldbo TO dba;
+ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo GRANT ALL ON TABLES TO dba;
+CREATE TABLE IF NOT EXISTS ldbo.exchgroup (groupcode varchar(10), booktype varchar(50));
+INSERT INTO ldbo.exchgroup VALUES ('N', 'NORMAL'), ('T', 'TRADE FOR TRADE');
+CREATE TABLE IF NOT EXISTS ldbo.billprefix (
+    firmnumber varchar(10), exchange varchar(10), groupcode varchar(10), groupname varchar(50), vallan varchar(20),
+    billprefix varchar(20), deliprefix varchar(20), contprefix varchar(20), nfinancialyear numeric
+);
+CREATE TABLE IF NOT EXISTS zensatro.settle (firmnumber varchar(10), exchcode varchar(10), groupcode varchar(10), groupname varchar(50), vallan varchar(20));
+INSERT INTO zensatro.settle VALUES ('1', 'NSE', 'N', 'NORMAL', '2026001'), ('1', 'BSE', 'N', 'NORMAL', '2026001');
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldbillprefixmast(OUT oresult varchar, IN icfirmnumber varchar, IN infinancialyear numeric,
+    IN icuact varchar, IN icexchangecode varchar, IN icbooktype varchar, IN icgroupcode varchar, IN invallan varchar,
+    IN icbillprefix varchar, IN icdeliprefix varchar, IN iccontprefix varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    INSERT INTO ldbo.billprefix
+      SELECT f, icexchangecode, icgroupcode, icbooktype, invallan, icbillprefix, icdeliprefix, iccontprefix, infinancialyear
+        FROM zensatro.ld_firmlist(icfirmnumber) f;
+    oresult := '99Prefix Saved';
+  ELSIF icuact = 'U' THEN
+    UPDATE ldbo.billprefix SET billprefix = icbillprefix, deliprefix = icdeliprefix, contprefix = iccontprefix
+     WHERE exchange = icexchangecode AND groupcode = icgroupcode AND vallan = invallan
+       AND firmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99Prefix Updated';
+  ELSIF icuact = 'D' THEN
+    DELETE FROM ldbo.billprefix
+     WHERE exchange = icexchangecode AND groupcode = icgroupcode AND vallan = invallan
+       AND firmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99Prefix Deleted';
+  ELSE
+    oresult := '-20001:Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;
+
+-- Category Master: a category code under a sub-category and scheme, per firm.
+CREATE TABLE IF NOT EXISTS zensatro.tblcategorymaster (
+    cfirmnumber varchar(10), ccategorycode varchar(20), csubcategorycode varchar(20), cscheme varchar(20),
+    ccategorydescription varchar(100), cfinancialyear varchar(4)
+);
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldcategorymast(OUT oresult varchar, IN icfirmnumber varchar, IN iccategorycode varchar,
+    IN icsubcategorycode varchar, IN icscheme varchar, IN iccategorydescription varchar, IN infinancialyear varchar, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    INSERT INTO zensatro.tblcategorymaster
+      SELECT f, iccategorycode, icsubcategorycode, icscheme, iccategorydescription, infinancialyear FROM zensatro.ld_firmlist(icfirmnumber) f;
+    oresult := '99~Category Saved';
+  ELSIF icuact = 'U' THEN
+    UPDATE zensatro.tblcategorymaster SET ccategorydescription = iccategorydescription
+     WHERE ccategorycode = iccategorycode AND csubcategorycode = icsubcategorycode AND cscheme = icscheme
+       AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99~Category Updated';
+  ELSIF icuact = 'D' THEN
+    DELETE FROM zensatro.tblcategorymaster
+     WHERE ccategorycode = iccategorycode AND csubcategorycode = icsubcategorycode AND cscheme = icscheme
+       AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99~Category Deleted';
+  ELSE
+    oresult := 'Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;
+
+-- Cheque Book Master: a bank's cheque book (its number and first and last cheque), per firm.
+CREATE TABLE IF NOT EXISTS zensatro.tblchqbook (
+    cfirmnumber varchar(10), cbankcode varchar(20), nbooknumber numeric, nstartchequeno numeric, nendchequeno numeric,
+    cfinancialyear varchar(4)
+);
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldchequebkmast(OUT oresult varchar, IN icfirmnumber varchar, IN icbankcode varchar,
+    IN inbooknumber numeric, IN instartchequeno numeric, IN inendchequeno numeric, IN infinancialyear varchar, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    INSERT INTO zensatro.tblchqbook
+      SELECT f, icbankcode, inbooknumber, instartchequeno, inendchequeno, infinancialyear FROM zensatro.ld_firmlist(icfirmnumber) f;
+    oresult := '99~Cheque Book Saved';
+  ELSIF icuact = 'U' THEN
+    UPDATE zensatro.tblchqbook SET nbooknumber = inbooknumber, nendchequeno = inendchequeno
+     WHERE cbankcode = icbankcode AND nstartchequeno = instartchequeno AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99~Cheque Book Updated';
+  ELSIF icuact = 'D' THEN
+    DELETE FROM zensatro.tblchqbook
+     WHERE cbankcode = icbankcode AND nstartchequeno = instartchequeno AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99~Cheque Book Deleted';
+  ELSE
+    oresult := 'Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;
+
+-- AML Master Profile: the turnover, receipt and payment limits of an AML profile code, per firm. Its firm grid
+-- names the firm list under the schema ldbo as well.
+CREATE OR REPLACE VIEW ldbo.tblfirmcreation AS SELECT * FROM zensatro.tblfirmcreation;
+CREATE TABLE IF NOT EXISTS zensatro.tblamlmaster (
+    cfirmnumber varchar(10), namlprofilecode numeric, nfinancialyear numeric,
+    ndailyjobbingturnover numeric, ntotaljobbingturnover numeric, ndailydeliveryturnover numeric, ntotaldeliveryturnover numeric,
+    ndailyturnover numeric, ntotalturnover numeric, ndailyreceiptcheque numeric, ntilldatereceipt numeric,
+    ndailypaymentcheque numeric, ntilldatepayment numeric
+);
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldamlprofilemaster(OUT oresult varchar, IN icfirmnumber varchar, IN infinancialyear numeric,
+    IN inamlcode numeric, IN indailyjobturn numeric, IN intotaljobturn numeric, IN indailydeliturn numeric, IN intotaldeliturn numeric,
+    IN indailytotturn numeric, IN intilldatetotturn numeric, IN indailyreceipts numeric, IN intotalreceipts numeric,
+    IN indailypayments numeric, IN intotalpayments numeric, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact IN ('I', 'U') THEN
+    DELETE FROM zensatro.tblamlmaster WHERE namlprofilecode = inamlcode AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    INSERT INTO zensatro.tblamlmaster
+      SELECT f, inamlcode, infinancialyear, indailyjobturn, intotaljobturn, indailydeliturn, intotaldeliturn, indailytotturn,
+             intilldatetotturn, indailyreceipts, intotalreceipts, indailypayments, intotalpayments
+        FROM zensatro.ld_firmlist(icfirmnumber) f;
+    oresult := CASE icuact WHEN 'I' THEN '99AML Profile Saved' ELSE '99AML Profile Updated' END;
+  ELSIF icuact = 'D' THEN
+    DELETE FROM zensatro.tblamlmaster WHERE namlprofilecode = inamlcode AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99AML Profile Deleted';
+  ELSE
+    oresult := 'Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;
+-- The profile the screen shows on opening (its load reads the first profile code).
+INSERT INTO zensatro.tblamlmaster VALUES ('1', 1, 2026, 100000, 1000000, 50000, 500000, 150000, 1500000, 10, 100, 10, 100);
+
+-- Opening Balance: the branches and the exchanges' segments its lookups list, the products its accounts carry and
+-- the opening balance of each account, exchange and branch.
+ALTER TABLE zensatro.exchange ADD COLUMN IF NOT EXISTS csegmentpermitted varchar(20);
+UPDATE zensatro.exchange SET csegmentpermitted = CASE code WHEN 'MCX' THEN 'COMMODITY' ELSE 'CASH' END;
+CREATE TABLE IF NOT EXISTS zensatro.branch (branchcode varchar(20), branchname varchar(100));
+INSERT INTO zensatro.branch VALUES ('HO', 'HEAD OFFICE');
+ALTER TABLE zensatro.ldfibs ADD COLUMN IF NOT EXISTS code varchar(20), ADD COLUMN IF NOT EXISTS family varchar(20),
+    ADD COLUMN IF NOT EXISTS groupcode varchar(20), ADD COLUMN IF NOT EXISTS subcode varchar(20);
+CREATE TABLE IF NOT EXISTS zensatro.tblproduct (cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100));
+CREATE TABLE IF NOT EXISTS zensatro.tblopenbal (
+    cfirmnumber varchar(10), caccountcode varchar(20), cexchcode varchar(10), cbranch varchar(20), nproductcode numeric,
+    nsubproductcode numeric, nopening numeric(18, 2), cdebitcredit varchar(10)
+);
