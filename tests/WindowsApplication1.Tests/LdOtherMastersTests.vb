@@ -145,4 +145,31 @@ Public Class LdOtherMastersTests
             CloseAll(menu)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub RiskProfileMasterAddsEditsAndDeletesAProfile()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuLDRiskProfileMaster", Nothing)
+            Toolbar(screen, "brMainMenu", "Add")
+            Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Firm number cannot be left blank"))
+            Member(screen, "ccboFirmnumber").EditValue = "1"
+            Member(screen, "ctxtRiskCode").Text = "7"
+            Member(screen, "ctxtBFLevelI").Text = "10"
+            Member(screen, "ctxtAFLevelI").Text = "15"
+            Dim saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True(10 = CDec(Scalar("select coalesce(max(nbhaircutlevel1), 0) from tblriskprofile where nriskprofilecode = 7 and cfirmnumber = '1'")), String.Join(" | ", saved))
+            Assert.Equal("7", Member(screen, "ctxtRiskCode").Text)
+
+            Toolbar(screen, "brMainMenu", "Edit")
+            Member(screen, "ctxtBFLevelI").Text = "20"
+            Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.Equal(20D, CDec(Scalar("select nbhaircutlevel1 from tblriskprofile where nriskprofilecode = 7")))
+
+            Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
+            Assert.Equal(0L, CLng(Scalar("select count(*) from tblriskprofile")))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
 End Class
