@@ -172,4 +172,28 @@ Public Class LdOtherMastersTests
             CloseAll(menu)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CustodianMasterAddsAndDeletesAParticipant()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuLDcustodianmast", Nothing)
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "ccboFirmnumber").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "NSE"
+            Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Participant Code Cannot be left blank"))
+            Member(screen, "ctxtparticipantcode").Text = "P100"
+            Member(screen, "ctxtterminalcode").Text = "T001"
+            Member(screen, "ctxtcustodiancode").Text = "C9"
+            Member(screen, "ctxtcustinstitution").Text = "ABC CUSTODIAL"
+            Dim saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from tblcustodian where cfirmnumber = '1' and cexchcode = 'NSE' and ccustodian = 'P100' and ccustodianname = 'ABC CUSTODIAL'")), String.Join(" | ", saved))
+            Assert.Equal("P100", Member(screen, "ctxtparticipantcode").Text)
+
+            Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
+            Assert.Equal(0L, CLng(Scalar("select count(*) from tblcustodian")))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
 End Class
