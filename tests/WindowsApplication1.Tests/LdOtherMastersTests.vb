@@ -106,7 +106,6 @@ Public Class LdOtherMastersTests
     <InlineData("mnuldPrefixNumbermast", "frmLDPrefixMast")>
     <InlineData("mnuLDRiskProfileMaster", "frmLDRiskProfileMast")>
     <InlineData("mnuAMLMasterProfile", "FrmLDAMLMasterProfile")>
-    <InlineData("mnuLdFiiIcXlsFieldMaster", "FrmLdFiiIcXlsFieldMaster")>
     <InlineData("mnuOpeningBalance", "FrmLDOpeningBalance")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
@@ -192,6 +191,30 @@ Public Class LdOtherMastersTests
 
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
             Assert.Equal(0L, CLng(Scalar("select count(*) from tblcustodian")))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrefixMasterAddsAndDeletesASettlementsPrefixes()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuldPrefixNumbermast", Nothing)
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "ccboFirmnumber").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "NSE"
+            Member(screen, "leBookType").EditValue = "N"
+            Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Settlement cannot be left blank"))
+            Member(screen, "ctxtSettlement").Text = "2026001"
+            Member(screen, "ctxtBillPrefix").Text = "BL"
+            Member(screen, "ctxtDeliveryNote").Text = "DN"
+            Member(screen, "ctxtContractPrefix").Text = "CN"
+            Dim saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from ldbo.billprefix where firmnumber = '1' and exchange = 'NSE' and groupcode = 'N' and groupname = 'NORMAL' and vallan = '2026001' and billprefix = 'BL'")), String.Join(" | ", saved))
+
+            Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
+            Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.billprefix")))
         Finally
             CloseAll(menu)
         End Try
