@@ -84,10 +84,9 @@ BEGIN
 END $$;
 
 
--- One address, group and NEAT machine for the seeded firm, so each screen opens on a record and lists the firms.
+-- One address and one group for the seeded firm, so each screen opens on a record and lists the firms.
 INSERT INTO zensatro.tblctclserver VALUES ('1', '10.0.0.1');
 INSERT INTO zensatro.tblctclgroupmaster VALUES ('1', 'HOGROUP');
-INSERT INTO zensatro.tblneatterminal VALUES ('NEATPC00', '1', 'Cash', 'NEAT0000');
 
 -- Lookups the branch and terminal screens fill their city and state boxes from.
 CREATE TABLE zensatro.tblstatelookup (cstate varchar(50) PRIMARY KEY);
@@ -224,3 +223,48 @@ BEGIN
     oresult := '98Error: unknown mode ' || coalesce(icuact, '');
   END IF;
 END $$;
+
+-- Back office terminal master (FrmLdBackOfficeTerminal): a terminal's codes for each firm given (a list, each
+-- firm followed by a comma). The screen reads the message after "99~".
+CREATE TABLE IF NOT EXISTS zensatro.tblproduct (cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100));
+INSERT INTO zensatro.tblproduct SELECT '1', 1, 'EQUITY' WHERE NOT EXISTS (SELECT 1 FROM zensatro.tblproduct WHERE cfirmnumber = '1' AND nproductcode = 1);
+
+CREATE PROCEDURE zensatro.sp_ldterminalparameters(OUT oresult varchar, IN mcuact varchar, IN icfirmnumber varchar, IN icexchcode varchar,
+  IN icterminalnumber varchar, IN icinternetterminal varchar, IN icincludeexclude varchar, IN icincexclcode varchar,
+  IN icclientocode varchar, IN icdelcharincode varchar, IN icdelcharappearance varchar, IN icdelcode varchar,
+  IN icparticularproduct varchar, IN inproductcode varchar, IN inleftcharacters varchar, IN inrightcharacters varchar,
+  IN icblankocode varchar)
+LANGUAGE plpgsql AS $$
+DECLARE f varchar;
+BEGIN
+  FOREACH f IN ARRAY string_to_array(trim(BOTH ',' FROM icfirmnumber), ',') LOOP
+    f := trim(f);
+    CONTINUE WHEN f = '';
+    IF upper(mcuact) IN ('I', 'U') THEN
+      IF upper(mcuact) = 'I' AND EXISTS (SELECT 1 FROM zensatro.termin WHERE firmnumber = f AND termin = icterminalnumber) THEN
+        oresult := '98~Terminal ' || icterminalnumber || ' already exists for firm ' || f; RETURN;
+      END IF;
+      DELETE FROM zensatro.termin WHERE firmnumber = f AND termin = icterminalnumber;
+      INSERT INTO zensatro.termin (firmnumber, exchange, termin, nproductcode, clientocode, inccode, delocode, blankocode,
+                                   charincode, charwhere, leftchars, rightchars, cinternetterminal)
+      VALUES (f, icexchcode, icterminalnumber, nullif(trim(inproductcode), '')::numeric, nullif(trim(icclientocode), ''),
+              icincexclcode, icdelcode, nullif(trim(icblankocode), ''), icdelcharincode, icdelcharappearance,
+              nullif(trim(inleftcharacters), '')::numeric, nullif(trim(inrightcharacters), '')::numeric, icinternetterminal);
+    ELSIF upper(mcuact) = 'D' THEN
+      DELETE FROM zensatro.termin WHERE firmnumber = f AND termin = icterminalnumber;
+    ELSE
+      oresult := '98~Error: unknown mode ' || coalesce(mcuact, ''); RETURN;
+    END IF;
+  END LOOP;
+  oresult := CASE upper(mcuact) WHEN 'I' THEN '99~Record Saved Successfully'
+                                WHEN 'U' THEN '99~Record Updated Successfully'
+                                ELSE '99~Record Deleted Successfully' END;
+END $$;
+
+-- The back office's client accounts (own code and account name) and product list, which the back office
+-- terminal screen checks its client codes and products against.
+CREATE TABLE zensatro.ldfibs (firmnumber varchar(10), code varchar(20), oowncode varchar(20), fibsacct varchar(100));
+INSERT INTO zensatro.ldfibs VALUES ('1', 'Inhouse', 'C0001', 'JOBBING ACCOUNT'), ('1', 'Inhouse', 'D0001', 'DELIVERY ACCOUNT'),
+                                   ('1', 'Inhouse', 'PRO01', 'PRO ACCOUNT');
+CREATE TABLE ldbo.tblproductinformation (cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100));
+INSERT INTO ldbo.tblproductinformation VALUES ('1', 1, 'EQUITY');

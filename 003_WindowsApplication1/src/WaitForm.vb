@@ -47,4 +47,15 @@ Public Class WaitForm
             End If
         End Set
     End Property
+
+    ''' <summary>The text the window shows; the screens change it as their work moves on.</summary>
+    Public Property Caption As String
+        Get
+            Return lblCaption.Text
+        End Get
+        Set(ByVal value As String)
+            lblCaption.Text = value
+            Refresh()
+        End Set
+    End Property
 End Class

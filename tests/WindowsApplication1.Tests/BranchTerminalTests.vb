@@ -71,9 +71,10 @@ Public Class BranchTerminalTests
 
     ''' <summary>Clicks the screen's toolbar button of that caption (LD_ToolBar names each button by it).</summary>
     Private Shared Sub Toolbar(screen As Form, name As String)
-        ' The framework screens (FrmCore) carry their toolbar in the menu bar control mnuBarAutomate.
-        Dim holder As Object = If(screen.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing, Field(Of Control)(screen, "mnuBarAutomate"), screen)
-        Dim bar = CType(holder.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(holder), DevExpress.XtraBars.BarManager)
+        ' The screen's own bar manager, or for the framework screens (FrmCore) the one of their menu bar control.
+        Dim holder As Object = If(screen.Controls.Find("mnuBarAutomate", True).FirstOrDefault(), screen)
+        Dim bar = holder.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Select(Function(f) TryCast(f.GetValue(holder), DevExpress.XtraBars.BarManager)).First(Function(b) b IsNot Nothing AndAlso b.Items.Count > 0)
         bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(b) b.Name = name).PerformClick()
         Application.DoEvents()
     End Sub
@@ -189,6 +190,36 @@ Public Class BranchTerminalTests
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("HO/Y", listed)
+    End Sub
+
+    ''' <summary>The back office terminal master saves a new terminal's codes for the chosen firm and lists it.</summary>
+    <Fact>
+    Public Sub BackOfficeTerminalIsSavedAndListed()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim terminals As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuLdBackOfficeTerminal")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmbFirmNumber").EditValue = "1"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leexchangeCode").EditValue = "NSE"
+                                     Field(Of Control)(screen, "cTxtTerminalNo").Text = "T0002"
+                                     Field(Of Control)(screen, "cTxtIncludeExcludeCode").Text = "INC01"
+                                     Field(Of Control)(screen, "cTxtJobbingClient").Text = "C0001"
+                                     Field(Of Control)(screen, "cTxtDeliveryCode").Text = "D0001"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeProductCategory").EditValue = 1D
+                                     Field(Of Control)(screen, "cTxtdelCharInCode").Text = "X"
+                                     Toolbar(screen, "Save")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwTerminalParam")
+                                     For r = 0 To grid.RowCount - 1
+                                         terminals.Add(CStr(grid.GetRowCellValue(r, "Terminal Code")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("T0002", terminals)
     End Sub
 
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
