@@ -268,3 +268,52 @@ INSERT INTO zensatro.ldfibs VALUES ('1', 'Inhouse', 'C0001', 'JOBBING ACCOUNT'),
                                    ('1', 'Inhouse', 'PRO01', 'PRO ACCOUNT');
 CREATE TABLE ldbo.tblproductinformation (cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100));
 INSERT INTO ldbo.tblproductinformation VALUES ('1', 1, 'EQUITY');
+
+-- CTCL terminal activation (FrmLDCTCLTerminal): one CTCL id's details for each firm given (a list, each firm
+-- followed by a comma); dates come as dd-Mon-yyyy text.
+CREATE PROCEDURE zensatro.sp_ldctclterminal(OUT oresult varchar, IN icfirmnumber varchar, IN icuseraction varchar, IN icexchcode varchar,
+  IN icmarketsegment varchar, IN icvsatleasedlineid varchar, IN icuserid varchar, IN icctcladdress1 varchar, IN icctcladdress2 varchar,
+  IN icctcladdress3 varchar, IN icctclcity varchar, IN inctclpincode varchar, IN icstate varchar, IN ictelephoneno1 varchar,
+  IN icfaxnumber varchar, IN icemailid varchar, IN iccontactperson varchar, IN icdesignation varchar, IN icconnectivitymode varchar,
+  IN icapprovedpersonusingctcl varchar, IN icfathername varchar, IN iddateofbirth varchar, IN icresidentialaddress1 varchar,
+  IN icresidentialaddress2 varchar, IN icresidentialaddress3 varchar, IN icresidentialaddress4 varchar, IN inresidentialpincode varchar,
+  IN icpermanentaddress1 varchar, IN icpermanentaddress2 varchar, IN icpermanentaddress3 varchar, IN icpermanentaddress4 varchar,
+  IN inpermanentpincode varchar, IN ictradingmemberrelation varchar, IN icctclidnoalloted varchar, IN idctclidallotementdate varchar,
+  IN idctcliddisabledate varchar, IN icnatureofpayment varchar, IN icctclidstatus varchar, IN icncfmregistration varchar,
+  IN idncfmvalidupto varchar, IN icctclidpurpose varchar, IN icnameofsubbroker varchar, IN icsubbrokersebiregno varchar,
+  IN icauthorisedpersonname varchar, IN icmapindetails varchar)
+LANGUAGE plpgsql AS $$
+DECLARE f varchar;
+BEGIN
+  FOREACH f IN ARRAY string_to_array(trim(BOTH ',' FROM icfirmnumber), ',') LOOP
+    f := trim(f);
+    CONTINUE WHEN f = '';
+    IF upper(icuseraction) = 'I' AND EXISTS (SELECT 1 FROM zensatro.tblctclactivation WHERE cfirmnumber = f AND cctclidnoalloted = icctclidnoalloted) THEN
+      oresult := '98CTCL Id ' || icctclidnoalloted || ' already exists for firm ' || f; RETURN;
+    END IF;
+    DELETE FROM zensatro.tblctclactivation WHERE cfirmnumber = f AND cctclidnoalloted = icctclidnoalloted;
+    IF upper(icuseraction) IN ('I', 'U') THEN
+      INSERT INTO zensatro.tblctclactivation (cfirmnumber, cctclidnoalloted, cexchcode, cmarketsegment, cvsatleasedlineid, cuserid,
+        cctcladdress1, cctcladdress2, cctcladdress3, cctclcity, nctclpincode, cstate, ctelephoneno1, cfaxnumber, cemailid,
+        ccontactperson, cdesignation, cconnectivitymode, capprovedpersonusingctcl, cfathername, ddateofbirth,
+        cresidentialaddress1, cresidentialaddress2, cresidentialaddress3, cresidentialaddress4, nresidentialpincode,
+        cpermanentaddress1, cpermanentaddress2, cpermanentaddress3, cpermanentaddress4, npermanentpincode,
+        ctradingmemberrelation, dctclidallotementdate, dctcliddisabledate, cnatureofpayment, cctclidstatus, cncfmregistration,
+        dncfmvalidupto, cctclidpurpose, cnameofsubbroker, csubbrokersebiregno, cauthorisedpersonname, cmapindetails, csuccessflag)
+      VALUES (f, icctclidnoalloted, icexchcode, icmarketsegment, icvsatleasedlineid, icuserid,
+        icctcladdress1, icctcladdress2, icctcladdress3, icctclcity, nullif(inctclpincode, '')::numeric, icstate, ictelephoneno1,
+        icfaxnumber, icemailid, iccontactperson, icdesignation, icconnectivitymode, icapprovedpersonusingctcl, icfathername,
+        to_date(nullif(iddateofbirth, ''), 'DD-Mon-YYYY'), icresidentialaddress1, icresidentialaddress2, icresidentialaddress3,
+        icresidentialaddress4, nullif(inresidentialpincode, '')::numeric, icpermanentaddress1, icpermanentaddress2,
+        icpermanentaddress3, icpermanentaddress4, nullif(inpermanentpincode, '')::numeric, ictradingmemberrelation,
+        to_date(nullif(idctclidallotementdate, ''), 'DD-Mon-YYYY'), to_date(nullif(idctcliddisabledate, ''), 'DD-Mon-YYYY'),
+        icnatureofpayment, icctclidstatus, icncfmregistration, to_date(nullif(idncfmvalidupto, ''), 'DD-Mon-YYYY'),
+        icctclidpurpose, icnameofsubbroker, icsubbrokersebiregno, icauthorisedpersonname, icmapindetails, 'Y');
+    ELSIF upper(icuseraction) <> 'D' THEN
+      oresult := '98Error: unknown mode ' || coalesce(icuseraction, ''); RETURN;
+    END IF;
+  END LOOP;
+  oresult := CASE upper(icuseraction) WHEN 'I' THEN '99Record Saved Successfully'
+                                      WHEN 'U' THEN '99Record Updated Successfully'
+                                      ELSE '99Record Deleted Successfully' END;
+END $$;

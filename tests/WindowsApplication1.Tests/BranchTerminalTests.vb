@@ -222,6 +222,51 @@ Public Class BranchTerminalTests
         Assert.Contains("T0002", terminals)
     End Sub
 
+    ''' <summary>The CTCL terminal master activates a new CTCL id for the chosen firm, with its terminal, approved person and allotment details, and lists it when opened again.</summary>
+    <Fact>
+    Public Sub CtclTerminalIsActivatedAndListed()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim ids As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmbFirmNumber").EditValue = "1"
+                                     For Each box In {"cTxtLeasedLineID", "cTxtUserID", "cTxtAddress1", "cTxtAddress2", "cTxtAddress3", "cTxtContactPerson",
+                                                      "cTxtAPSName", "cTxtAPSFatherName", "cTxtAPSResidential", "cTxtAPSAdderess1", "cTxtAPSAddress2",
+                                                      "cTxtAPDPermanentAdd1", "cTxtPermanentAdd2", "cTxtAPDPermanentAdd3"}
+                                         Field(Of Control)(screen, box).Text = box.Substring(4).ToUpperInvariant()
+                                     Next
+                                     For Each city In {"cTxtAPSCity", "cTxtAPDPermCity"}
+                                         Field(Of Control)(screen, city).Text = "MUMBAI"
+                                     Next
+                                     For Each pin In {"cTxtPinCode", "cTxtAPDPincode", "cTxtAPDPermntPincode"}
+                                         Field(Of Control)(screen, pin).Text = "400001"
+                                     Next
+                                     Field(Of Control)(screen, "cTxtTelephone").Text = "02212345678"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeCity").EditValue = "MUMBAI"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeCTCLState").EditValue = "MAHARASHTRA"
+                                     Field(Of DevExpress.XtraEditors.DateEdit)(screen, "DtAPSDOF").DateTime = New Date(1980, 3, 5)
+                                     Field(Of Control)(screen, "cTxtODCtclNo").Text = "100000000000002"
+                                     Field(Of DevExpress.XtraEditors.DateEdit)(screen, "DtODAlloted").DateTime = New Date(2024, 4, 1)
+                                     Toolbar(screen, "Save")
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                     menu = New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCTCLTerminal")
+                                     For r = 0 To grid.RowCount - 1
+                                         ids.Add(CStr(grid.GetRowCellValue(r, "CTCL ID No")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("100000000000002", ids)
+    End Sub
+
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
     Private Shared Function Texts(c As Control) As String
         Dim fi = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
