@@ -317,3 +317,38 @@ BEGIN
                                       WHEN 'U' THEN '99Record Updated Successfully'
                                       ELSE '99Record Deleted Successfully' END;
 END $$;
+
+-- L&D branch master (frmLDBranchmaster): the branch of a firm in the back office's BRANCHHO; dates come as
+-- dd/mm/yyyy text, an empty one as NULL.
+CREATE PROCEDURE zensatro.sp_ldbranch(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icbranchcode varchar,
+  IN icbranchname varchar, IN icbranchaddress1 varchar, IN icbranchaddress2 varchar, IN icbranchaddress3 varchar,
+  IN icdefaultcode varchar, IN icemail varchar, IN icftpdir varchar, IN icauthsign1 varchar, IN icauthsign2 varchar,
+  IN icctclbranch varchar, IN icctcldealer varchar, IN icrocode varchar, IN ichdfcprintlocation varchar,
+  IN icutiprintlocation varchar, IN icscbprintlocation varchar, IN iccitiprintlocation varchar, IN iciciciprintlocation varchar,
+  IN icidbiprintlocation varchar, IN icbranchactive varchar, IN ictelephone varchar, IN icbranchtype varchar,
+  IN iccontactperson varchar, IN idopendate varchar, IN idclosedate varchar, IN icmobile varchar, IN icipaddress varchar,
+  IN icsavetocdsl varchar, IN icdpid varchar, IN icsavetonsdl varchar, IN icyesprintlocation varchar, IN icbranchsubtype varchar,
+  IN icservicebranch varchar, IN icfofrontcode varchar, IN iccurfrontcode varchar, IN icprintbranch varchar,
+  IN iccommonbranch varchar, IN innoofcopies numeric, IN inbranchpincode numeric, IN icbranchcity varchar,
+  IN icbranchstate varchar, IN icbranchcountry varchar, IN icpanno varchar, IN icapregistrationno varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  DELETE FROM ldbo.branchho WHERE firmnumber = icfirmnumber AND branchcode = icbranchcode;
+  IF upper(icuact) = 'D' THEN
+    oresult := '99Record Deleted Successfully'; RETURN;
+  ELSIF upper(icuact) NOT IN ('I', 'U') THEN
+    oresult := '98Error: unknown mode ' || coalesce(icuact, ''); RETURN;
+  END IF;
+  INSERT INTO ldbo.branchho (firmnumber, branchcode, branchname, address1, address2, address3, defaultcode, email, ftpdir,
+    authsign1, authsign2, ctclbranchcode, ctcldealercode, crocode, chdfcprintlocation, cutiprintlocation, cscbprintlocation,
+    ccitiprintlocation, ciciciprintlocation, cidbiprintlocation, active, tel1, branchtype, contactperson, opendate, closedate,
+    cmobileno, cctclipaddress, cyesbankprintlocation, csubbranchtype, cservicebranch, cfofrontcode, ccurfrontcode, cprintbranch,
+    nnoofcopies, npincode, ccity, cstate, ccountry, cpanno, capregistrationno)
+  VALUES (icfirmnumber, icbranchcode, icbranchname, icbranchaddress1, icbranchaddress2, icbranchaddress3, icdefaultcode, icemail,
+    icftpdir, icauthsign1, icauthsign2, icctclbranch, icctcldealer, icrocode, ichdfcprintlocation, icutiprintlocation,
+    icscbprintlocation, iccitiprintlocation, iciciciprintlocation, icidbiprintlocation, icbranchactive, ictelephone, icbranchtype,
+    iccontactperson, to_date(nullif(trim(idopendate), ''), 'DD/MM/YYYY'), to_date(nullif(trim(idclosedate), ''), 'DD/MM/YYYY'),
+    icmobile, icipaddress, icyesprintlocation, icbranchsubtype, icservicebranch, icfofrontcode, iccurfrontcode, icprintbranch,
+    innoofcopies, inbranchpincode, icbranchcity, icbranchstate, icbranchcountry, icpanno, icapregistrationno);
+  oresult := CASE upper(icuact) WHEN 'I' THEN '99Record Saved Successfully' ELSE '99Record Updated Successfully' END;
+END $$;

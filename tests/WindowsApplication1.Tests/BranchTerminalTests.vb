@@ -267,6 +267,32 @@ Public Class BranchTerminalTests
         Assert.Contains("100000000000002", ids)
     End Sub
 
+    ''' <summary>The L&amp;D branch master creates a branch for the ticked firm and lists it among the branches.</summary>
+    <Fact>
+    Public Sub BranchIsCreatedForTheTickedFirm()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim branches As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuldbranchmaster")
+                                     Toolbar(screen, "Add")
+                                     Field(Of Control)(screen, "ctxtbranchcode").Text = "FORT"
+                                     Field(Of Control)(screen, "ctxtbranchname").Text = "FORT BRANCH"
+                                     Field(Of Control)(screen, "ctxtbranchaddress1").Text = "1 MAIN ROAD"
+                                     Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldfirmname").SetRowCellValue(0, "SEL", 1)
+                                     Toolbar(screen, "Save")
+                                     Dim list = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldbranchdetails")
+                                     For r = 0 To list.RowCount - 1
+                                         branches.Add(CStr(list.GetRowCellValue(r, "BRANCHCODE")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("FORT", branches)
+    End Sub
+
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
     Private Shared Function Texts(c As Control) As String
         Dim fi = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
