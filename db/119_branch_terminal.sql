@@ -352,3 +352,35 @@ BEGIN
     innoofcopies, inbranchpincode, icbranchcity, icbranchstate, icbranchcountry, icpanno, icapregistrationno);
   oresult := CASE upper(icuact) WHEN 'I' THEN '99Record Saved Successfully' ELSE '99Record Updated Successfully' END;
 END $$;
+
+-- CTCL terminal master (FrmLDGCTCLTerminalMast): a CTCL terminal of each firm given (a list, each firm followed by
+-- a comma), the client codes it replaces and its product. The screen reads the message after "99~".
+CREATE TABLE zensatro.tblctclterminal (
+  cfirmnumber varchar(10), cfinancialyear varchar(4), cexchange varchar(10), cterminal varchar(20), cclientcode varchar(20),
+  creplacecode varchar(20), nproductcode numeric, cctclterminalid varchar(30),
+  PRIMARY KEY (cfirmnumber, cterminal));
+
+CREATE PROCEDURE zensatro.sp_genctclterminal(OUT oresult varchar, IN icfirmnumber varchar, IN icmuact varchar, IN icfinancialyear varchar,
+  IN icexchange varchar, IN icterminal varchar, IN icclientcode varchar, IN icreplacecode varchar, IN inproductcode numeric,
+  IN icctclterminalid varchar)
+LANGUAGE plpgsql AS $$
+DECLARE f varchar;
+BEGIN
+  FOREACH f IN ARRAY string_to_array(trim(BOTH ',' FROM icfirmnumber), ',') LOOP
+    f := trim(f);
+    CONTINUE WHEN f = '';
+    IF upper(icmuact) = 'I' AND EXISTS (SELECT 1 FROM zensatro.tblctclterminal WHERE cfirmnumber = f AND cterminal = icterminal) THEN
+      oresult := '98~Terminal ' || icterminal || ' already exists for firm ' || f; RETURN;
+    END IF;
+    DELETE FROM zensatro.tblctclterminal WHERE cfirmnumber = f AND cterminal = icterminal;
+    IF upper(icmuact) IN ('I', 'U') THEN
+      INSERT INTO zensatro.tblctclterminal VALUES (f, icfinancialyear, icexchange, icterminal, icclientcode, icreplacecode,
+                                                   inproductcode, icctclterminalid);
+    ELSIF upper(icmuact) <> 'D' THEN
+      oresult := '98~Error: unknown mode ' || coalesce(icmuact, ''); RETURN;
+    END IF;
+  END LOOP;
+  oresult := CASE upper(icmuact) WHEN 'I' THEN '99~Record Saved Successfully'
+                                 WHEN 'U' THEN '99~Record Updated Successfully'
+                                 ELSE '99~Record Deleted Successfully' END;
+END $$;

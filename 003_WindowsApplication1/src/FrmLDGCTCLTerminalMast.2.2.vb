@@ -67,7 +67,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
                 ' "Select" column do not reach it.
                 .Properties.DataSource = ModDataCall.LD_DataTable(mcQryStr, gcUserId, gcUserPass, gcDataString(0), mcUsrSign)
                 .Properties.DisplayMember = "Firm"
-                .Properties.ValueMember = "Firm Number"
+                .Properties.ValueMember = "FirmNumber"
             End With
         Catch ex As Exception
             CatchOperations(ex, Me)

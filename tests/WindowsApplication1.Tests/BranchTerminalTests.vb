@@ -293,6 +293,35 @@ Public Class BranchTerminalTests
         Assert.Contains("FORT", branches)
     End Sub
 
+    ''' <summary>The CTCL terminal master saves a terminal with its replacing client code and product for the chosen firm and lists it.</summary>
+    <Fact>
+    Public Sub CtclTerminalCodeIsSavedAndListed()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim terminals As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuCTCLTermMast")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmboFirmNumber").EditValue = "1"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leexchange").EditValue = "NSE"
+                                     Field(Of Control)(screen, "cTxtTerminal").Text = "GT01"
+                                     Field(Of Control)(screen, "cTxtClientCodeBegning").Text = "A"
+                                     Field(Of Control)(screen, "cTXtReplaceClientCode").Text = "C0001"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeProductProduction").EditValue = 1D
+                                     Field(Of Control)(screen, "cTxtCTCLTerminalID").Text = "CTID0001"
+                                     Toolbar(screen, "Save")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCTCLTerminal")
+                                     For r = 0 To grid.RowCount - 1
+                                         terminals.Add(CStr(grid.GetRowCellValue(r, "Teminal")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("GT01", terminals)
+    End Sub
+
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
     Private Shared Function Texts(c As Control) As String
         Dim fi = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
