@@ -38,12 +38,12 @@ Public Class BranchTerminalTests
         Dim menu As New WindowsApplication1.frmMenu()
         Dim opened As Form = Nothing, wasShown As Boolean
         Dim shown = AnsweringYes(Sub()
-                                             menu.Show()
-                                             opened = OpenFromMenu(menu, item)
-                                             wasShown = opened IsNot Nothing AndAlso opened.Visible
-                                             If opened IsNot Nothing Then opened.Dispose()
-                                             menu.Hide()
-                                         End Sub)
+                                     menu.Show()
+                                     opened = OpenFromMenu(menu, item)
+                                     wasShown = opened IsNot Nothing AndAlso opened.Visible
+                                     If opened IsNot Nothing Then opened.Dispose()
+                                     menu.Hide()
+                                 End Sub)
         Assert.True(wasShown, String.Join(" | ", shown))
         Assert.Equal(screen, opened.GetType().Name)
     End Sub
