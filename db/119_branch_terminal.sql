@@ -84,10 +84,9 @@ BEGIN
 END $$;
 
 
--- One address, group and NEAT machine for the seeded firm, so each screen opens on a record and lists the firms.
+-- One address and one group for the seeded firm, so each screen opens on a record and lists the firms.
 INSERT INTO zensatro.tblctclserver VALUES ('1', '10.0.0.1');
 INSERT INTO zensatro.tblctclgroupmaster VALUES ('1', 'HOGROUP');
-INSERT INTO zensatro.tblneatterminal VALUES ('NEATPC00', '1', 'Cash', 'NEAT0000');
 
 -- Lookups the branch and terminal screens fill their city and state boxes from.
 CREATE TABLE zensatro.tblstatelookup (cstate varchar(50) PRIMARY KEY);
@@ -223,4 +222,165 @@ BEGIN
   ELSE
     oresult := '98Error: unknown mode ' || coalesce(icuact, '');
   END IF;
+END $$;
+
+-- Back office terminal master (FrmLdBackOfficeTerminal): a terminal's codes for each firm given (a list, each
+-- firm followed by a comma). The screen reads the message after "99~".
+CREATE TABLE IF NOT EXISTS zensatro.tblproduct (cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100));
+INSERT INTO zensatro.tblproduct SELECT '1', 1, 'EQUITY' WHERE NOT EXISTS (SELECT 1 FROM zensatro.tblproduct WHERE cfirmnumber = '1' AND nproductcode = 1);
+
+CREATE PROCEDURE zensatro.sp_ldterminalparameters(OUT oresult varchar, IN mcuact varchar, IN icfirmnumber varchar, IN icexchcode varchar,
+  IN icterminalnumber varchar, IN icinternetterminal varchar, IN icincludeexclude varchar, IN icincexclcode varchar,
+  IN icclientocode varchar, IN icdelcharincode varchar, IN icdelcharappearance varchar, IN icdelcode varchar,
+  IN icparticularproduct varchar, IN inproductcode varchar, IN inleftcharacters varchar, IN inrightcharacters varchar,
+  IN icblankocode varchar)
+LANGUAGE plpgsql AS $$
+DECLARE f varchar;
+BEGIN
+  FOREACH f IN ARRAY string_to_array(trim(BOTH ',' FROM icfirmnumber), ',') LOOP
+    f := trim(f);
+    CONTINUE WHEN f = '';
+    IF upper(mcuact) IN ('I', 'U') THEN
+      IF upper(mcuact) = 'I' AND EXISTS (SELECT 1 FROM zensatro.termin WHERE firmnumber = f AND termin = icterminalnumber) THEN
+        oresult := '98~Terminal ' || icterminalnumber || ' already exists for firm ' || f; RETURN;
+      END IF;
+      DELETE FROM zensatro.termin WHERE firmnumber = f AND termin = icterminalnumber;
+      INSERT INTO zensatro.termin (firmnumber, exchange, termin, nproductcode, clientocode, inccode, delocode, blankocode,
+                                   charincode, charwhere, leftchars, rightchars, cinternetterminal)
+      VALUES (f, icexchcode, icterminalnumber, nullif(trim(inproductcode), '')::numeric, nullif(trim(icclientocode), ''),
+              icincexclcode, icdelcode, nullif(trim(icblankocode), ''), icdelcharincode, icdelcharappearance,
+              nullif(trim(inleftcharacters), '')::numeric, nullif(trim(inrightcharacters), '')::numeric, icinternetterminal);
+    ELSIF upper(mcuact) = 'D' THEN
+      DELETE FROM zensatro.termin WHERE firmnumber = f AND termin = icterminalnumber;
+    ELSE
+      oresult := '98~Error: unknown mode ' || coalesce(mcuact, ''); RETURN;
+    END IF;
+  END LOOP;
+  oresult := CASE upper(mcuact) WHEN 'I' THEN '99~Record Saved Successfully'
+                                WHEN 'U' THEN '99~Record Updated Successfully'
+                                ELSE '99~Record Deleted Successfully' END;
+END $$;
+
+-- The back office's client accounts (own code and account name) and product list, which the back office
+-- terminal screen checks its client codes and products against.
+CREATE TABLE zensatro.ldfibs (firmnumber varchar(10), code varchar(20), oowncode varchar(20), fibsacct varchar(100));
+INSERT INTO zensatro.ldfibs VALUES ('1', 'Inhouse', 'C0001', 'JOBBING ACCOUNT'), ('1', 'Inhouse', 'D0001', 'DELIVERY ACCOUNT'),
+                                   ('1', 'Inhouse', 'PRO01', 'PRO ACCOUNT');
+CREATE TABLE ldbo.tblproductinformation (cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100));
+INSERT INTO ldbo.tblproductinformation VALUES ('1', 1, 'EQUITY');
+
+-- CTCL terminal activation (FrmLDCTCLTerminal): one CTCL id's details for each firm given (a list, each firm
+-- followed by a comma); dates come as dd-Mon-yyyy text.
+CREATE PROCEDURE zensatro.sp_ldctclterminal(OUT oresult varchar, IN icfirmnumber varchar, IN icuseraction varchar, IN icexchcode varchar,
+  IN icmarketsegment varchar, IN icvsatleasedlineid varchar, IN icuserid varchar, IN icctcladdress1 varchar, IN icctcladdress2 varchar,
+  IN icctcladdress3 varchar, IN icctclcity varchar, IN inctclpincode varchar, IN icstate varchar, IN ictelephoneno1 varchar,
+  IN icfaxnumber varchar, IN icemailid varchar, IN iccontactperson varchar, IN icdesignation varchar, IN icconnectivitymode varchar,
+  IN icapprovedpersonusingctcl varchar, IN icfathername varchar, IN iddateofbirth varchar, IN icresidentialaddress1 varchar,
+  IN icresidentialaddress2 varchar, IN icresidentialaddress3 varchar, IN icresidentialaddress4 varchar, IN inresidentialpincode varchar,
+  IN icpermanentaddress1 varchar, IN icpermanentaddress2 varchar, IN icpermanentaddress3 varchar, IN icpermanentaddress4 varchar,
+  IN inpermanentpincode varchar, IN ictradingmemberrelation varchar, IN icctclidnoalloted varchar, IN idctclidallotementdate varchar,
+  IN idctcliddisabledate varchar, IN icnatureofpayment varchar, IN icctclidstatus varchar, IN icncfmregistration varchar,
+  IN idncfmvalidupto varchar, IN icctclidpurpose varchar, IN icnameofsubbroker varchar, IN icsubbrokersebiregno varchar,
+  IN icauthorisedpersonname varchar, IN icmapindetails varchar)
+LANGUAGE plpgsql AS $$
+DECLARE f varchar;
+BEGIN
+  FOREACH f IN ARRAY string_to_array(trim(BOTH ',' FROM icfirmnumber), ',') LOOP
+    f := trim(f);
+    CONTINUE WHEN f = '';
+    IF upper(icuseraction) = 'I' AND EXISTS (SELECT 1 FROM zensatro.tblctclactivation WHERE cfirmnumber = f AND cctclidnoalloted = icctclidnoalloted) THEN
+      oresult := '98CTCL Id ' || icctclidnoalloted || ' already exists for firm ' || f; RETURN;
+    END IF;
+    DELETE FROM zensatro.tblctclactivation WHERE cfirmnumber = f AND cctclidnoalloted = icctclidnoalloted;
+    IF upper(icuseraction) IN ('I', 'U') THEN
+      INSERT INTO zensatro.tblctclactivation (cfirmnumber, cctclidnoalloted, cexchcode, cmarketsegment, cvsatleasedlineid, cuserid,
+        cctcladdress1, cctcladdress2, cctcladdress3, cctclcity, nctclpincode, cstate, ctelephoneno1, cfaxnumber, cemailid,
+        ccontactperson, cdesignation, cconnectivitymode, capprovedpersonusingctcl, cfathername, ddateofbirth,
+        cresidentialaddress1, cresidentialaddress2, cresidentialaddress3, cresidentialaddress4, nresidentialpincode,
+        cpermanentaddress1, cpermanentaddress2, cpermanentaddress3, cpermanentaddress4, npermanentpincode,
+        ctradingmemberrelation, dctclidallotementdate, dctcliddisabledate, cnatureofpayment, cctclidstatus, cncfmregistration,
+        dncfmvalidupto, cctclidpurpose, cnameofsubbroker, csubbrokersebiregno, cauthorisedpersonname, cmapindetails, csuccessflag)
+      VALUES (f, icctclidnoalloted, icexchcode, icmarketsegment, icvsatleasedlineid, icuserid,
+        icctcladdress1, icctcladdress2, icctcladdress3, icctclcity, nullif(inctclpincode, '')::numeric, icstate, ictelephoneno1,
+        icfaxnumber, icemailid, iccontactperson, icdesignation, icconnectivitymode, icapprovedpersonusingctcl, icfathername,
+        to_date(nullif(iddateofbirth, ''), 'DD-Mon-YYYY'), icresidentialaddress1, icresidentialaddress2, icresidentialaddress3,
+        icresidentialaddress4, nullif(inresidentialpincode, '')::numeric, icpermanentaddress1, icpermanentaddress2,
+        icpermanentaddress3, icpermanentaddress4, nullif(inpermanentpincode, '')::numeric, ictradingmemberrelation,
+        to_date(nullif(idctclidallotementdate, ''), 'DD-Mon-YYYY'), to_date(nullif(idctcliddisabledate, ''), 'DD-Mon-YYYY'),
+        icnatureofpayment, icctclidstatus, icncfmregistration, to_date(nullif(idncfmvalidupto, ''), 'DD-Mon-YYYY'),
+        icctclidpurpose, icnameofsubbroker, icsubbrokersebiregno, icauthorisedpersonname, icmapindetails, 'Y');
+    ELSIF upper(icuseraction) <> 'D' THEN
+      oresult := '98Error: unknown mode ' || coalesce(icuseraction, ''); RETURN;
+    END IF;
+  END LOOP;
+  oresult := CASE upper(icuseraction) WHEN 'I' THEN '99Record Saved Successfully'
+                                      WHEN 'U' THEN '99Record Updated Successfully'
+                                      ELSE '99Record Deleted Successfully' END;
+END $$;
+
+-- L&D branch master (frmLDBranchmaster): the branch of a firm in the back office's BRANCHHO; dates come as
+-- dd/mm/yyyy text, an empty one as NULL.
+CREATE PROCEDURE zensatro.sp_ldbranch(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icbranchcode varchar,
+  IN icbranchname varchar, IN icbranchaddress1 varchar, IN icbranchaddress2 varchar, IN icbranchaddress3 varchar,
+  IN icdefaultcode varchar, IN icemail varchar, IN icftpdir varchar, IN icauthsign1 varchar, IN icauthsign2 varchar,
+  IN icctclbranch varchar, IN icctcldealer varchar, IN icrocode varchar, IN ichdfcprintlocation varchar,
+  IN icutiprintlocation varchar, IN icscbprintlocation varchar, IN iccitiprintlocation varchar, IN iciciciprintlocation varchar,
+  IN icidbiprintlocation varchar, IN icbranchactive varchar, IN ictelephone varchar, IN icbranchtype varchar,
+  IN iccontactperson varchar, IN idopendate varchar, IN idclosedate varchar, IN icmobile varchar, IN icipaddress varchar,
+  IN icsavetocdsl varchar, IN icdpid varchar, IN icsavetonsdl varchar, IN icyesprintlocation varchar, IN icbranchsubtype varchar,
+  IN icservicebranch varchar, IN icfofrontcode varchar, IN iccurfrontcode varchar, IN icprintbranch varchar,
+  IN iccommonbranch varchar, IN innoofcopies numeric, IN inbranchpincode numeric, IN icbranchcity varchar,
+  IN icbranchstate varchar, IN icbranchcountry varchar, IN icpanno varchar, IN icapregistrationno varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  DELETE FROM ldbo.branchho WHERE firmnumber = icfirmnumber AND branchcode = icbranchcode;
+  IF upper(icuact) = 'D' THEN
+    oresult := '99Record Deleted Successfully'; RETURN;
+  ELSIF upper(icuact) NOT IN ('I', 'U') THEN
+    oresult := '98Error: unknown mode ' || coalesce(icuact, ''); RETURN;
+  END IF;
+  INSERT INTO ldbo.branchho (firmnumber, branchcode, branchname, address1, address2, address3, defaultcode, email, ftpdir,
+    authsign1, authsign2, ctclbranchcode, ctcldealercode, crocode, chdfcprintlocation, cutiprintlocation, cscbprintlocation,
+    ccitiprintlocation, ciciciprintlocation, cidbiprintlocation, active, tel1, branchtype, contactperson, opendate, closedate,
+    cmobileno, cctclipaddress, cyesbankprintlocation, csubbranchtype, cservicebranch, cfofrontcode, ccurfrontcode, cprintbranch,
+    nnoofcopies, npincode, ccity, cstate, ccountry, cpanno, capregistrationno)
+  VALUES (icfirmnumber, icbranchcode, icbranchname, icbranchaddress1, icbranchaddress2, icbranchaddress3, icdefaultcode, icemail,
+    icftpdir, icauthsign1, icauthsign2, icctclbranch, icctcldealer, icrocode, ichdfcprintlocation, icutiprintlocation,
+    icscbprintlocation, iccitiprintlocation, iciciciprintlocation, icidbiprintlocation, icbranchactive, ictelephone, icbranchtype,
+    iccontactperson, to_date(nullif(trim(idopendate), ''), 'DD/MM/YYYY'), to_date(nullif(trim(idclosedate), ''), 'DD/MM/YYYY'),
+    icmobile, icipaddress, icyesprintlocation, icbranchsubtype, icservicebranch, icfofrontcode, iccurfrontcode, icprintbranch,
+    innoofcopies, inbranchpincode, icbranchcity, icbranchstate, icbranchcountry, icpanno, icapregistrationno);
+  oresult := CASE upper(icuact) WHEN 'I' THEN '99Record Saved Successfully' ELSE '99Record Updated Successfully' END;
+END $$;
+
+-- CTCL terminal master (FrmLDGCTCLTerminalMast): a CTCL terminal of each firm given (a list, each firm followed by
+-- a comma), the client codes it replaces and its product. The screen reads the message after "99~".
+CREATE TABLE zensatro.tblctclterminal (
+  cfirmnumber varchar(10), cfinancialyear varchar(4), cexchange varchar(10), cterminal varchar(20), cclientcode varchar(20),
+  creplacecode varchar(20), nproductcode numeric, cctclterminalid varchar(30),
+  PRIMARY KEY (cfirmnumber, cterminal));
+
+CREATE PROCEDURE zensatro.sp_genctclterminal(OUT oresult varchar, IN icfirmnumber varchar, IN icmuact varchar, IN icfinancialyear varchar,
+  IN icexchange varchar, IN icterminal varchar, IN icclientcode varchar, IN icreplacecode varchar, IN inproductcode numeric,
+  IN icctclterminalid varchar)
+LANGUAGE plpgsql AS $$
+DECLARE f varchar;
+BEGIN
+  FOREACH f IN ARRAY string_to_array(trim(BOTH ',' FROM icfirmnumber), ',') LOOP
+    f := trim(f);
+    CONTINUE WHEN f = '';
+    IF upper(icmuact) = 'I' AND EXISTS (SELECT 1 FROM zensatro.tblctclterminal WHERE cfirmnumber = f AND cterminal = icterminal) THEN
+      oresult := '98~Terminal ' || icterminal || ' already exists for firm ' || f; RETURN;
+    END IF;
+    DELETE FROM zensatro.tblctclterminal WHERE cfirmnumber = f AND cterminal = icterminal;
+    IF upper(icmuact) IN ('I', 'U') THEN
+      INSERT INTO zensatro.tblctclterminal VALUES (f, icfinancialyear, icexchange, icterminal, icclientcode, icreplacecode,
+                                                   inproductcode, icctclterminalid);
+    ELSIF upper(icmuact) <> 'D' THEN
+      oresult := '98~Error: unknown mode ' || coalesce(icmuact, ''); RETURN;
+    END IF;
+  END LOOP;
+  oresult := CASE upper(icmuact) WHEN 'I' THEN '99~Record Saved Successfully'
+                                 WHEN 'U' THEN '99~Record Updated Successfully'
+                                 ELSE '99~Record Deleted Successfully' END;
 END $$;
