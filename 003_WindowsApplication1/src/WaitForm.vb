@@ -47,4 +47,11 @@ Public Class WaitForm
             End If
         End Set
     End Property
+
+    ''' <summary>The caption, as the screens that show the window through its Visible set it.</summary>
+    Public WriteOnly Property Caption As String
+        Set(ByVal value As String)
+            SetLoadingMsg = value
+        End Set
+    End Property
 End Class

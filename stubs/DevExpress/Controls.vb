@@ -69,6 +69,14 @@ Namespace DevExpress.XtraEditors
             MyBase.OnLoad(e)
             _loaded = True
         End Sub
+
+        ''' <summary>
+        ''' Mono's Form validates every child as it closes; WinForms validates the active control only, so a screen
+        ''' whose other editors hold a saved code or nothing still closes from its Exit.
+        ''' </summary>
+        Public Overrides Function ValidateChildren() As Boolean
+            Return Validate()
+        End Function
     End Class
 
     Public Class XtraUserControl

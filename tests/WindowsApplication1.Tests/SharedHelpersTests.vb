@@ -21,7 +21,7 @@ Public Class SharedHelpersTests
     <Fact>
     Public Sub BrowseSearchesThePickedRowsValueBackToItsCaller()
         LogIn()
-        Using menu As New Form With {.Name = "FrmMenu", .IsMdiContainer = True}
+        Using menu As New Form With {.Name = "frmMenu", .IsMdiContainer = True}
             menu.Show()
             ' As the domain screen opens it (FrmDomainName's browse).
             Dim browse As New WindowsApplication1.FrmCommonBrowse
