@@ -1,0 +1,179 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The other masters (group B-other-masters) as frmMenu opens them for the seeded user after the HO login, driven
+' through their own toolbars against the local database (db/start.sh, db/120_other_masters.sql). Needs an X display.
+Public Class OtherMastersTests
+    Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase
+    Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
+
+    ''' <summary>Logs in as frmLogin does and gives frmMenu, the default instance the screens name.</summary>
+    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+        Dim forms = Program.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Any).GetValue(Nothing)
+        Dim menu As WindowsApplication1.frmMenu = forms.GetType().GetProperty("frmMenu", Any).GetValue(forms)
+        LoginTests.Answering(Sub() menu.Show())
+        Application.DoEvents()
+        Return menu
+    End Function
+
+    ''' <summary>
+    ''' Does one step as the user does and answers each window it opens: a message box with <paramref name="answer"/>
+    ''' (its text is kept), the browse window by double-clicking the row whose first cell is <paramref name="pick"/>.
+    ''' </summary>
+    Private Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                   Dim text = f.GetType().GetField("msgbox_text", Any)
+                                   If text IsNot Nothing Then
+                                       shown.Add(CStr(text.GetValue(f)))
+                                       f.DialogResult = answer
+                                   ElseIf TypeOf f Is WindowsApplication1.FrmCommonBrowse Then
+                                       Dim view As DevExpress.XtraGrid.Views.Grid.GridView = f.GetType().GetProperty("grvwBrowse", Any).GetValue(f)
+                                       Dim row = Enumerable.Range(0, view.RowCount).Where(Function(r) CStr(view.GetRowCellValue(r, view.Columns(0))) = pick).DefaultIfEmpty(-1).First()
+                                       shown.Add(f.Text)
+                                       If row < 0 Then f.Close() : Continue For
+                                       view.FocusedRowHandle = row
+                                       Dim grid = f.Controls.Find("grconBrowse", True).Single()
+                                       Dim rows = grid.Controls.OfType(Of DataGridView)().Single()
+                                       GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(rows, {EventArgs.Empty})
+                                   ElseIf f.GetType().Name = "FrmSpreadSheet" Then
+                                       ' The export window: its sheet's texts, as the user reads them.
+                                       Dim sheet As DevExpress.Spreadsheet.Worksheet = CType(Member(f, "SpreadsheetCtrl"), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
+                                       shown.Add(f.Text)
+                                       For r = 1 To 20
+                                           For Each c In "ABCDEFGH"
+                                               Dim v = sheet.Cells(c & r).Value
+                                               If v IsNot Nothing Then shown.Add(CStr(v).Trim())
+                                           Next
+                                       Next
+                                       f.Close()
+                                   Else
+                                       shown.Add(f.Text)
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+            Application.DoEvents()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    Private Shared Function Member(screen As Form, name As String) As Object
+        Return screen.GetType().GetProperty(name, Any).GetValue(screen)
+    End Function
+
+    ''' <summary>Clicks the screen's toolbar button of that name (Add, Edit, Delete, Save, Browse, Exit, ...).</summary>
+    Private Shared Function Click(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
+        Dim bar As DevExpress.XtraBars.BarManager = Member(screen, "brMainMenu")
+        Dim item = bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = button)
+        Assert.True(item.Enabled, button & " is disabled")
+        Return Doing(Sub() item.PerformClick(), answer, pick)
+    End Function
+
+    Private Shared Sub Type(screen As Form, field As String, text As String)
+        Dim box As Control = Member(screen, field)
+        box.Text = text
+    End Sub
+
+    Private Shared Function Rows(sql As String) As DataTable
+        Return Program.GetType("WindowsApplication1.generalmodule").GetMethod("GetDataTable", {GetType(String)}).Invoke(Nothing, {sql})
+    End Function
+
+    ''' <summary>Opens the screen from its menu item as the user does; gives the screen and the menu item.</summary>
+    Private Shared Function Opened(item As String, screenName As String) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
+        Doing(Sub() button.PerformClick())
+        Return (menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed), button)
+    End Function
+
+    ''' <summary>Closes what a test left open, so the next test opens its screen afresh.</summary>
+    Private Shared Sub Leave(opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem))
+        opened.Screen.Dispose()
+        opened.Button.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' One master through its toolbar: Exit closes it and gives its menu item back; then add two records and save
+    ''' each, find the first again with Browse, change its description and save, export the grid to the spreadsheet
+    ''' window, delete the second.
+    ''' </summary>
+    <Theory>
+    <InlineData("mnureason", "frmRejReasonMaster", "ntxtReasonCode", "ctxtReasonDescription", "tblreason", "nreasoncode", "creason", "41", "42", "Signature differs", "Photo missing", "Signature missing")>
+    <InlineData("mnuRiskReasonMaster", "frmRiskReasonMaster", "ctxtRiskCode", "ctxtRiskDesc", "tblclriskreasonmast", "criskreasoncode", "criskreasondesc", "RK1", "RK2", "High turnover", "Cash deposits", "Large turnover")>
+    <InlineData("mnuCouriermast", "frmCourierMaster", "ctxtCourierCode", "ctxtCourierName", "tblcourier", "ccouriercode", "ccouriername", "CR1", "CR2", "Blue Dart", "Speed Post", "Blue Dart Express")>
+    <InlineData("mnuPortfolioMaster", "frmPortfolioMaster", "ctxtPortfolioCode", "ctxtPortfolioDesc", "tblclportfoliomast", "cportfoliocode", "cportfoliodesc", "PF1", "PF2", "Equity", "Debt", "Equity and hybrid")>
+    <InlineData("mnuBillCategoryMaster", "frmBillCategoryMaster", "ctxtBillCatCode", "ctxtBillCatDesc", "tblclbillcategory", "cbillcode", "cbillcategory", "BC1", "BC2", "Monthly", "Quarterly", "Monthly bill")>
+    <InlineData("mnuISICmaster", "frmISICmaster", "ctxtisiclocalcode", "ctxtisiclocalDesc", "tblccmclisicmast", "clocalisiccode", "clocalisicdesc", "0111", "0112", "Growing of cereals", "Growing of rice", "Growing of wheat")>
+    <InlineData("mnujrgschmmaster", "frmVELNEDEXSchemeMaster", "ctxtSchemeCode", "ntxtSchemeCharges", "tblvelnedexscheme", "cscheme", "nschemecharges", "SILVER", "GOLD", "250", "500", "300")>
+    Public Sub MasterAddsFindsModifiesAndDeletesThroughItsToolbar(item As String, screenName As String, codeBox As String, descBox As String, table As String,
+                                                                 codeColumn As String, descColumn As String, first As String, second As String,
+                                                                 firstText As String, secondText As String, changedText As String)
+        Dim opened = Me.Opened(item, screenName)
+        Try
+            Assert.Equal({"Do You Want To Exit"}, Click(opened.Screen, "Exit"))
+            Assert.True(opened.Screen.IsDisposed)
+            Assert.True(opened.Button.Enabled)
+        Finally
+            Leave(opened)
+        End Try
+
+        opened = Me.Opened(item, screenName)
+        Dim screen = opened.Screen
+        Try
+            For Each row In {(first, firstText), (second, secondText)}
+                Click(screen, "Add")
+                Type(screen, codeBox, row.Item1)
+                Type(screen, descBox, row.Item2)
+                Dim saved = Click(screen, "Save")
+                Assert.Equal(2, saved.Count)
+            Next
+            Dim stored = Rows($"select {descColumn} from {table} where {codeColumn} in ('{first}', '{second}') order by {codeColumn} = '{second}'")
+            Assert.Equal({firstText, secondText}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+
+            Dim found = Click(screen, "Browse", pick:=first)
+            Assert.True(first = CStr(Member(screen, codeBox).Text), String.Join("|", found))
+            Assert.Equal(firstText, CStr(Member(screen, descBox).Text))
+
+            Click(screen, "Edit")
+            Type(screen, descBox, changedText)
+            Click(screen, "Save")
+            Assert.Equal(changedText, CStr(Rows($"select {descColumn} from {table} where {codeColumn} = '{first}'").Rows(0)(0)))
+
+            Dim exported = Click(screen, "Excel")
+            Assert.Contains(first, exported)
+            Assert.Contains(changedText, exported)
+
+            Click(screen, "Browse", pick:=second)
+            Click(screen, "Delete")
+            Assert.Equal(0, Rows($"select 1 from {table} where {codeColumn} = '{second}'").Rows.Count)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EmptyCodeShowsTheScreensOwnMessage()
+        Dim opened = Me.Opened("mnureason", "frmRejReasonMaster")
+        Try
+            Click(opened.Screen, "Add")
+            ' The user leaves the code empty and goes on to the description.
+            Dim shown = Doing(Sub() CType(Member(opened.Screen, "ctxtReasonDescription"), Control).Focus(), DialogResult.OK)
+            Assert.Equal({"Reject Reason Code can not be Left Empty"}, shown)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+End Class
