@@ -117,3 +117,55 @@ BEGIN
     WHERE clocalisiccode = icisiclocalcode;
   END IF;
 END $$;
+
+-- Derivatives Market (FrmBravaNixsMaster): the L&D scrip master "company" (company@cmldlink), its rows of
+-- category FUTOPT being the derivatives, and the instrument types of the instrument master. ldbo names the
+-- L&D owner whose firm list (ldbo.tblfirmcreation@cmldlink) is this database's.
+CREATE TABLE zensatro.company (
+  firmnumber varchar(10), code varchar(20), fibsacct varchar(20), oowncode varchar(20), facevalue numeric,
+  marklot numeric, bookdate date, recorddate date, cut_date date, dividend numeric, right1 numeric, right2 numeric,
+  bonus1 numeric, bonus2 numeric, rate numeric, premium numeric, corporateaction varchar(10), demat varchar(10),
+  instrutyp varchar(10), category varchar(10), multiplier numeric, expirydate date, foperiod numeric,
+  ccashsearchcode varchar(20), nhaircut numeric, nvalfactor numeric, nbaseunit numeric, cunitofmeasurement varchar(20),
+  cunitoftrading varchar(20), nissuesize numeric, cbondscrip varchar(1), ntradeablelot numeric, npricenumerator numeric,
+  npricedenominator numeric, ngeneralnumerator numeric, ngenerlorviliaminator numeric, cnbfceligible varchar(1),
+  nnbfcratio numeric, cbloombergcode varchar(20), ccusipcode varchar(20), cseedolcode varchar(20), creuterscode varchar(20),
+  nsectorcode numeric, canalystcode varchar(10), ninactive numeric, ncommodityt2t numeric, nmaxpositionlimit numeric,
+  nrmsfee numeric, nagricommodity numeric, ccommoditygroup varchar(20), nphysical numeric, cshortname varchar(30),
+  cexchangetoken varchar(20), cclearingcode varchar(20));
+INSERT INTO zensatro.company (firmnumber, code, oowncode, category, demat) VALUES ('1', 'RELIANCE', 'RELIANCE', 'EQ        ', 'Y');
+
+CREATE TABLE zensatro.instrument_master (instrument varchar(10), firm_code varchar(10), exp_day numeric);
+INSERT INTO zensatro.instrument_master (instrument) VALUES ('FUTCUR'), ('FUTCOM'), ('FUTIDX'), ('FUTSTK'), ('OPTIDX'), ('OPTSTK');
+
+CREATE SCHEMA ldbo;
+GRANT USAGE ON SCHEMA ldbo TO dba;
+CREATE VIEW ldbo.tblfirmcreation AS SELECT * FROM zensatro.tblfirmcreation;
+GRANT SELECT ON ldbo.tblfirmcreation TO dba;
+
+-- One derivative for one firm: add ("I"), change ("U") or delete ("D") the FUTOPT row of that own code.
+CREATE PROCEDURE zensatro.sp_bravanixsmarket(OUT oresult varchar, IN iuact varchar, IN icfirmnumber varchar, IN icowncode varchar,
+  IN inmultiplier numeric, IN icinstrutyp varchar, IN inbaseunit numeric, IN icunitofmeasurement varchar, IN icunitoftrading varchar,
+  IN intradeablelot numeric, IN ingeneralnumerator numeric, IN ingeneraldenominator numeric, IN inpricenumerator numeric,
+  IN inpricedenominator numeric, IN inperiod numeric, IN idexpirydate date, IN icdemat varchar, IN iccashsearchcode varchar,
+  IN icbloombergcode varchar, IN iccusipcode varchar, IN icseedolcode varchar, IN icreuterscode varchar, IN icbondscrip varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF upper(iuact) = 'I' AND EXISTS (SELECT 1 FROM zensatro.company
+      WHERE firmnumber = icfirmnumber AND oowncode = icowncode AND category = 'FUTOPT    ') THEN
+    oresult := '98Error: ' || icowncode || ' already exists for firm ' || icfirmnumber;
+    RETURN;
+  END IF;
+  DELETE FROM zensatro.company WHERE firmnumber = icfirmnumber AND oowncode = icowncode AND category = 'FUTOPT    ';
+  IF upper(iuact) = 'D' THEN
+    oresult := '99Record Deleted Successfully';
+    RETURN;
+  END IF;
+  INSERT INTO zensatro.company (firmnumber, code, oowncode, category, multiplier, instrutyp, nbaseunit, cunitofmeasurement,
+    cunitoftrading, ntradeablelot, ngeneralnumerator, ngenerlorviliaminator, npricenumerator, npricedenominator, foperiod,
+    expirydate, demat, ccashsearchcode, cbloombergcode, ccusipcode, cseedolcode, creuterscode, cbondscrip)
+  VALUES (icfirmnumber, icowncode, icowncode, 'FUTOPT    ', inmultiplier, icinstrutyp, inbaseunit, icunitofmeasurement,
+    icunitoftrading, intradeablelot, ingeneralnumerator, ingeneraldenominator, inpricenumerator, inpricedenominator, inperiod,
+    idexpirydate, icdemat, iccashsearchcode, icbloombergcode, iccusipcode, icseedolcode, icreuterscode, icbondscrip);
+  oresult := '99Record Saved Successfully';
+END $$;

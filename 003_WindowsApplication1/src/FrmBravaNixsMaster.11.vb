@@ -2,7 +2,6 @@ Imports DevExpress.XtraBars.ViewInfo
 Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Grid
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class FrmBravaNixsMaster
     Inherits DevExpress.XtraEditors.XtraForm
 

@@ -109,13 +109,6 @@ Partial Public Class frmMenu
         End Try
     End Sub
 
-    Private Sub mnubravaNixsMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubravaNixsMaster.ItemClick
-        Call MainformDisplay()
-        FrmBravaNixsMaster.MdiParent = Me
-        FrmBravaNixsMaster.Show()
-        mnubravaNixsMaster.Enabled = False
-    End Sub
-
     Private Sub mnuLdBackOfficeTerminal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdBackOfficeTerminal.ItemClick
         Call MainformDisplay()
         FrmLdBackOfficeTerminal.MdiParent = Me

@@ -160,4 +160,11 @@ Partial Public Class frmMenu
         mnuldDepositoryMast.Enabled = False
     End Sub
 
+
+    Private Sub mnubravaNixsMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubravaNixsMaster.ItemClick
+        Call MainformDisplay()
+        FrmBravaNixsMaster.MdiParent = Me
+        FrmBravaNixsMaster.Show()
+        mnubravaNixsMaster.Enabled = False
+    End Sub
 End Class

@@ -389,7 +389,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         ''' <summary>The value of a cell; columns without a data field keep the values set on them.</summary>
-        Public Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
+        Private Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
             Dim r = GetRow(rowHandle)
             If r Is Nothing Then Return Nothing
             Dim field = FieldOf(column)

@@ -76,7 +76,7 @@ Public Class OtherMastersTests
 
     ''' <summary>Clicks the screen's toolbar button of that name (Add, Edit, Delete, Save, Browse, Exit, ...).</summary>
     Private Shared Function Click(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
-        Dim bar As DevExpress.XtraBars.BarManager = Member(screen, "brMainMenu")
+        Dim bar = CType(screen.GetType().GetProperties(Any).First(Function(p) p.PropertyType Is GetType(DevExpress.XtraBars.BarManager)).GetValue(screen), DevExpress.XtraBars.BarManager)
         Dim item = bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = button)
         Assert.True(item.Enabled, button & " is disabled")
         Return Doing(Sub() item.PerformClick(), answer, pick)
@@ -172,6 +172,44 @@ Public Class OtherMastersTests
             ' The user leaves the code empty and goes on to the description.
             Dim shown = Doing(Sub() CType(Member(opened.Screen, "ctxtReasonDescription"), Control).Focus(), DialogResult.OK)
             Assert.Equal({"Reject Reason Code can not be Left Empty"}, shown)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The derivatives market through its toolbar: add a derivative for the ticked firm and save, find it with
+    ''' Browse, delete it from all firms, exit.
+    ''' </summary>
+    <Fact>
+    Public Sub DerivativeIsAddedFoundAndDeletedThroughItsToolbar()
+        Dim opened = Me.Opened("mnubravaNixsMaster", "FrmBravaNixsMaster")
+        Dim screen = opened.Screen
+        Try
+            Click(screen, "Add")
+            Type(screen, "cTxtSearchCode", "NIFTYFUT")
+            Type(screen, "cTxtContractMul", "50")
+            Type(screen, "SpContractPeriod", "1")
+            CType(Member(screen, "DtContractExpiry"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2027, 1, 28)
+            CType(Member(screen, "LeCashSearchCode"), DevExpress.XtraEditors.LookUpEdit).EditValue = "RELIANCE"
+            CType(Member(screen, "LeInstrumentType"), DevExpress.XtraEditors.LookUpEdit).EditValue = "FUTIDX"
+            CType(Member(screen, "GrVwFirmNumber"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "Select", 1D)
+            Assert.Equal({"Do you want to save this Record ?", "Record Saved Successfully"}, Click(screen, "Save"))
+            Dim stored = Rows("select firmnumber, multiplier, instrutyp, ccashsearchcode, expirydate from company where oowncode = 'NIFTYFUT' and category = 'FUTOPT    '")
+            Assert.Equal(1, stored.Rows.Count)
+            Assert.Equal({"1", "50", "FUTIDX", "RELIANCE"}, {CStr(stored.Rows(0)(0)), CStr(stored.Rows(0)(1)), CStr(stored.Rows(0)(2)), CStr(stored.Rows(0)(3))})
+            Assert.Equal(New Date(2027, 1, 28), CDate(stored.Rows(0)(4)))
+
+            Type(screen, "cTxtSearchCode", "")
+            Click(screen, "Browse", pick:="1")
+            Assert.Equal("NIFTYFUT", CStr(Member(screen, "cTxtSearchCode").Text))
+            Assert.Equal("50", CStr(Member(screen, "cTxtContractMul").Text))
+
+            Assert.Equal({"Do You want to Delete this Record from all Firms ?", "Record Deleted Successfully"}, Click(screen, "Delete"))
+            Assert.Equal(0, Rows("select 1 from company where oowncode = 'NIFTYFUT'").Rows.Count)
+
+            Click(screen, "Exit")
+            Assert.True(screen.IsDisposed)
         Finally
             Leave(opened)
         End Try
