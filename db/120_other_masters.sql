@@ -138,9 +138,9 @@ INSERT INTO zensatro.company (firmnumber, code, oowncode, category, demat) VALUE
 CREATE TABLE zensatro.instrument_master (instrument varchar(10), firm_code varchar(10), exp_day numeric);
 INSERT INTO zensatro.instrument_master (instrument) VALUES ('FUTCUR'), ('FUTCOM'), ('FUTIDX'), ('FUTSTK'), ('OPTIDX'), ('OPTSTK');
 
-CREATE SCHEMA ldbo;
+CREATE SCHEMA IF NOT EXISTS ldbo;
 GRANT USAGE ON SCHEMA ldbo TO dba;
-CREATE VIEW ldbo.tblfirmcreation AS SELECT * FROM zensatro.tblfirmcreation;
+CREATE OR REPLACE VIEW ldbo.tblfirmcreation AS SELECT * FROM zensatro.tblfirmcreation;
 GRANT SELECT ON ldbo.tblfirmcreation TO dba;
 
 -- One derivative for one firm: add ("I"), change ("U") or delete ("D") the FUTOPT row of that own code.
@@ -168,4 +168,193 @@ BEGIN
     icunitoftrading, intradeablelot, ingeneralnumerator, ingeneraldenominator, inpricenumerator, inpricedenominator, inperiod,
     idexpirydate, icdemat, iccashsearchcode, icbloombergcode, iccusipcode, icseedolcode, icreuterscode, icbondscrip);
   oresult := '99Record Saved Successfully';
+END $$;
+
+-- Oracle's TRIM of a number or a date (TRIM(tblclacccategory.nrisklevel), TRIM(...deffectivefromdate)): the
+-- Oracle stand-in sends TRIM(x) as btrim(x), and for these the text is Oracle's.
+CREATE FUNCTION zensatro.btrim(numeric) RETURNS text LANGUAGE sql IMMUTABLE AS $$ SELECT $1::text $$;
+CREATE FUNCTION zensatro.btrim(timestamp) RETURNS text LANGUAGE sql IMMUTABLE AS $$ SELECT upper(to_char($1, 'DD-MON-YYYY')) $$;
+CREATE FUNCTION zensatro.btrim(pg_catalog.date) RETURNS text LANGUAGE sql IMMUTABLE AS $$ SELECT upper(to_char($1, 'DD-MON-YYYY')) $$;
+
+-- Account Category Master and the CDD documents its two document lists offer.
+CREATE TABLE zensatro.tblclcdddocmast (cdoccode varchar(10) PRIMARY KEY, cdocdesc varchar(100));
+INSERT INTO zensatro.tblclcdddocmast VALUES ('PAN', 'PAN CARD'), ('PASSPORT', 'PASSPORT'), ('AADHAAR', 'AADHAAR CARD');
+CREATE TABLE zensatro.tblclacccategory (
+  ccategorycode varchar(10) PRIMARY KEY, ccategorydesc varchar(100), nrisklevel numeric(2), nindreviewperiod numeric(4),
+  nnonindreviewperiod numeric(4), deffectivefromdate date, cinddocrequired varchar(500), cnoninddocrequired varchar(500));
+CREATE PROCEDURE zensatro.sp_accountcategorymast(OUT oresult varchar, IN iuact varchar, IN iccategorycode varchar, IN iccategorydesc varchar,
+  IN inrisklevel numeric, IN inindreviewperiod numeric, IN innonindreviewperiod numeric, IN ideffectivefromdate date,
+  IN icinddocrequired varchar, IN icnoninddocrequired varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_code_master('tblclacccategory', 'ccategorycode', 'ccategorydesc', iuact, iccategorycode, iccategorydesc);
+  IF oresult LIKE '99%' AND upper(iuact) <> 'D' THEN
+    UPDATE zensatro.tblclacccategory SET nrisklevel = inrisklevel, nindreviewperiod = inindreviewperiod,
+      nnonindreviewperiod = innonindreviewperiod, deffectivefromdate = ideffectivefromdate,
+      cinddocrequired = icinddocrequired, cnoninddocrequired = icnoninddocrequired
+    WHERE ccategorycode = iccategorycode;
+  END IF;
+END $$;
+
+-- CM Proof Master (the proof groups: their document date type D/E/O and KRA entity) and CM Document Master (the
+-- documents of each proof; the uploaded format's bytes stay empty here, the file goes to the FTP host).
+CREATE TABLE zensatro.tblcmproof (cproofid varchar(10) PRIMARY KEY, cproofdesc varchar(100), cdocdatetype varchar(1), ckracategory varchar(1));
+CREATE PROCEDURE zensatro.sp_groupdocument(OUT oresult varchar, IN icuact varchar, IN icgroupcode varchar, IN icgroupdescription varchar,
+  IN icdatetype varchar, IN ickraentity varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_code_master('tblcmproof', 'cproofid', 'cproofdesc', icuact, icgroupcode, icgroupdescription);
+  IF oresult LIKE '99%' AND upper(icuact) <> 'D' THEN
+    UPDATE zensatro.tblcmproof SET cdocdatetype = icdatetype, ckracategory = ickraentity WHERE cproofid = icgroupcode;
+  END IF;
+END $$;
+CREATE TABLE zensatro.tblcmdocument (ndocumentid numeric(10) PRIMARY KEY, cproofid varchar(10), cdocumentcode varchar(10),
+  cdocumentdesc varchar(100), cuploadformat varchar(1), cfilename varchar(200), pdocformat bytea);
+CREATE PROCEDURE zensatro.sp_document(OUT oresult varchar, IN icuact varchar, IN icproofid varchar, IN icdocumentcode varchar,
+  IN icdocumentdesc varchar, IN indocumentid numeric, IN icuploadformat varchar, IN icfilename varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF upper(icuact) = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.tblcmdocument WHERE cproofid = icproofid AND cdocumentcode = icdocumentcode) THEN
+      oresult := '98Error: the document ' || icdocumentcode || ' already exists for ' || icproofid;
+      RETURN;
+    END IF;
+    INSERT INTO zensatro.tblcmdocument (ndocumentid, cproofid, cdocumentcode, cdocumentdesc, cuploadformat, cfilename)
+    VALUES ((SELECT coalesce(max(ndocumentid), 0) + 1 FROM zensatro.tblcmdocument), icproofid, icdocumentcode, icdocumentdesc,
+            icuploadformat, icfilename);
+    oresult := '99Record Saved Successfully';
+  ELSIF upper(icuact) = 'U' THEN
+    UPDATE zensatro.tblcmdocument SET cproofid = icproofid, cdocumentcode = icdocumentcode, cdocumentdesc = icdocumentdesc,
+      cuploadformat = icuploadformat, cfilename = coalesce(icfilename, cfilename) WHERE ndocumentid = indocumentid;
+    oresult := '99Record Updated Successfully';
+  ELSE
+    DELETE FROM zensatro.tblcmdocument WHERE ndocumentid = indocumentid;
+    oresult := '99Record Deleted Successfully';
+  END IF;
+END $$;
+
+-- Employee Master, with the L&D zones and branches it offers (ldbo.tblzonalmaster, ldbo.branchho over the link).
+CREATE TABLE IF NOT EXISTS ldbo.tblzonalmaster (czocode varchar(10), czoname varchar(100));
+INSERT INTO ldbo.tblzonalmaster VALUES ('WEST', 'WESTERN ZONE'), ('NORTH', 'NORTHERN ZONE');
+CREATE TABLE IF NOT EXISTS ldbo.branchho (branchcode varchar(10), branchname varchar(100));
+INSERT INTO ldbo.branchho VALUES ('HO', 'HEAD OFFICE'), ('MUM', 'MUMBAI');
+GRANT ALL ON ldbo.tblzonalmaster, ldbo.branchho TO dba;
+CREATE TABLE zensatro.tblempmaster (
+  cempcode varchar(10) PRIMARY KEY, cempname varchar(100), cpannumber varchar(10), cbranchname varchar(100), czone varchar(10),
+  djoiningdate date, dreleiveddate date, cdepartment varchar(50), cempgrade varchar(30), cckycempcode varchar(20),
+  cckycbranchcode varchar(20), cckycregioncode varchar(20), cckycficode varchar(20), cdesignation varchar(50),
+  cckycorgname varchar(100), cckycipvempcode varchar(20));
+CREATE PROCEDURE zensatro.sp_employee(OUT oresult varchar, IN icuact varchar, IN icemployeecode varchar, IN icemployeename varchar,
+  IN icpannumber varchar, IN icbranchname varchar, IN iczone varchar, IN idjoiningdate date, IN idreleivingdate date,
+  IN icdepartment varchar, IN icemployeetype varchar, IN icckycempcode varchar, IN icckycbrcode varchar, IN icckycregcode varchar,
+  IN icckycficode varchar, IN icdesignation varchar, IN icckycorgname varchar, IN icckycipvempcode varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_code_master('tblempmaster', 'cempcode', 'cempname', icuact, icemployeecode, icemployeename);
+  IF oresult LIKE '99%' AND upper(icuact) <> 'D' THEN
+    UPDATE zensatro.tblempmaster SET cpannumber = icpannumber, cbranchname = icbranchname, czone = iczone,
+      djoiningdate = idjoiningdate, dreleiveddate = idreleivingdate, cdepartment = icdepartment, cempgrade = icemployeetype,
+      cckycempcode = icckycempcode, cckycbranchcode = icckycbrcode, cckycregioncode = icckycregcode, cckycficode = icckycficode,
+      cdesignation = icdesignation, cckycorgname = icckycorgname, cckycipvempcode = icckycipvempcode
+    WHERE cempcode = icemployeecode;
+  END IF;
+END $$;
+
+-- Introducer Master.
+CREATE TABLE zensatro.tblintroducer (
+  cintroducercode varchar(10) PRIMARY KEY, cintroducername varchar(100), caddress1 varchar(100), caddress2 varchar(100),
+  caddress3 varchar(100), ccountry varchar(50), cstate varchar(50), ccity varchar(50), cpin varchar(10), cmobilenumber varchar(20),
+  cofficenumber varchar(20), cfaxnumber varchar(20), cpannumber varchar(10), cemailaddress varchar(100), ncommission numeric(7, 2));
+CREATE PROCEDURE zensatro.sp_introducer(OUT oresult varchar, IN icuact varchar, IN icintroducercode varchar, IN icintroducername varchar,
+  IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iccountry varchar, IN icstate varchar, IN iccity varchar,
+  IN icpin varchar, IN icmobilenumber varchar, IN icofficenumber varchar, IN icfaxnumber varchar, IN icpannumber varchar,
+  IN icemailaddress varchar, IN incommission numeric)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_code_master('tblintroducer', 'cintroducercode', 'cintroducername', icuact, icintroducercode, icintroducername);
+  IF oresult LIKE '99%' AND upper(icuact) <> 'D' THEN
+    UPDATE zensatro.tblintroducer SET caddress1 = icaddress1, caddress2 = icaddress2, caddress3 = icaddress3, ccountry = iccountry,
+      cstate = icstate, ccity = iccity, cpin = icpin, cmobilenumber = icmobilenumber, cofficenumber = icofficenumber,
+      cfaxnumber = icfaxnumber, cpannumber = icpannumber, cemailaddress = icemailaddress, ncommission = incommission
+    WHERE cintroducercode = icintroducercode;
+  END IF;
+END $$;
+
+-- Master Label: the L&D label identifiers of each firm (its save sends a file to the FTP host for SP_CMMASTERLABEL).
+CREATE TABLE IF NOT EXISTS ldbo.tblmasterlabelidentifier (coldidentifier varchar(30), clabelidentifier varchar(30), cdatatype varchar(10),
+  nstartfrom numeric, nendto numeric, dstartfrom date, nlabelnumber numeric, cfirmnumber varchar(10));
+GRANT ALL ON ldbo.tblmasterlabelidentifier TO dba;
+
+-- Product and Sub-product Masters.
+CREATE TABLE zensatro.tblproduct (cproductcode varchar(10) PRIMARY KEY, cproductname varchar(100), dstartdate date, denddate date,
+  capprovedby varchar(50), cremarks varchar(200));
+CREATE PROCEDURE zensatro.sp_product(OUT oresult varchar, IN icuact varchar, IN icproductcode varchar, IN icproductname varchar,
+  IN idstartdate date, IN idenddate date, IN icapprovedby varchar, IN icremarks varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_code_master('tblproduct', 'cproductcode', 'cproductname', icuact, icproductcode, icproductname);
+  IF oresult LIKE '99%' AND upper(icuact) <> 'D' THEN
+    UPDATE zensatro.tblproduct SET dstartdate = idstartdate, denddate = idenddate, capprovedby = icapprovedby, cremarks = icremarks
+    WHERE cproductcode = icproductcode;
+  END IF;
+END $$;
+CREATE TABLE zensatro.tblsubproduct (csubproductcode varchar(10) PRIMARY KEY, csubproductname varchar(100), cproductcode varchar(10),
+  dstartdate date, denddate date, capprovedby varchar(50), cremarks varchar(200));
+CREATE PROCEDURE zensatro.sp_subproduct(OUT oresult varchar, IN icuact varchar, IN icsubproductcode varchar, IN icsubproductname varchar,
+  IN icproductcode varchar, IN idstartdate date, IN idenddate date, IN icapprovedby varchar, IN icremarks varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_code_master('tblsubproduct', 'csubproductcode', 'csubproductname', icuact, icsubproductcode, icsubproductname);
+  IF oresult LIKE '99%' AND upper(icuact) <> 'D' THEN
+    UPDATE zensatro.tblsubproduct SET cproductcode = icproductcode, dstartdate = idstartdate, denddate = idenddate,
+      capprovedby = icapprovedby, cremarks = icremarks
+    WHERE csubproductcode = icsubproductcode;
+  END IF;
+END $$;
+
+-- Profile Master (the client risk profiles and what a score below and above 65 leads to).
+CREATE TABLE zensatro.tblutiprofile (nprofilecode numeric(5) PRIMARY KEY, cprofilename varchar(100), cscorebelow65 varchar(100),
+  cscoreabove65 varchar(100), nreviewperiod numeric(4), cdestprofilename varchar(100));
+CREATE PROCEDURE zensatro.sp_utiprofilemaster(OUT oresult varchar, IN iuact varchar, IN inprofilecode varchar, IN icprofilename varchar,
+  IN icscorebelow65 varchar, IN icscoreabove65 varchar, IN inreviewperiod numeric, IN icdestprofilename varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_code_master('tblutiprofile', 'nprofilecode', 'cprofilename', iuact, inprofilecode::numeric, icprofilename);
+  IF oresult LIKE '99%' AND upper(iuact) <> 'D' THEN
+    UPDATE zensatro.tblutiprofile SET cscorebelow65 = icscorebelow65, cscoreabove65 = icscoreabove65, nreviewperiod = inreviewperiod,
+      cdestprofilename = icdestprofilename
+    WHERE nprofilecode = inprofilecode::numeric;
+  END IF;
+END $$;
+
+-- Profile Setting: the profile row (db/070) also holds whether jobbing brokerage slabs show and how many checkers
+-- verify; the screen reads them through Sp_GetProfileDetails and saves the row through sp_profile.
+ALTER TABLE zensatro.tblprofile ADD COLUMN cshowjobbingbrokerage varchar(1), ADD COLUMN nnumberofcheckers numeric(2);
+CREATE OR REPLACE PROCEDURE zensatro.sp_getprofiledetails(OUT ocurprofile refcursor)
+LANGUAGE plpgsql AS $$
+BEGIN
+  OPEN ocurprofile FOR
+    SELECT cldusername, cldpassword, cldconnectstring, cldcdslusername, cldcdslpassword, cldcdslconnectstring,
+           cldndslusername, cldnsdlpassword, cldnsdlconnectstring, cshowjobbingbrokerage, nnumberofcheckers
+    FROM zensatro.tblprofile;
+END $$;
+CREATE PROCEDURE zensatro.sp_profile(OUT oresult varchar, IN icuact varchar, IN icldusername varchar, IN icldconnectstring varchar,
+  IN icldcdslusername varchar, IN icldcdslconnectstring varchar, IN icldndslusername varchar, IN icldnsdlconnectstring varchar,
+  IN icshowjobbingbrokerage varchar, IN innumberofcheckers numeric, IN icldpassword varchar, IN icldcdslpassword varchar,
+  IN icldnsdlpassword varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF upper(icuact) = 'I' THEN
+    INSERT INTO zensatro.tblprofile (cldusername, cldpassword, cldconnectstring, cldcdslusername, cldcdslpassword, cldcdslconnectstring,
+      cldndslusername, cldnsdlpassword, cldnsdlconnectstring, cshowjobbingbrokerage, nnumberofcheckers)
+    VALUES (icldusername, icldpassword, icldconnectstring, icldcdslusername, icldcdslpassword, icldcdslconnectstring,
+      icldndslusername, icldnsdlpassword, icldnsdlconnectstring, icshowjobbingbrokerage, innumberofcheckers);
+    oresult := '99Record Saved Successfully';
+  ELSE
+    UPDATE zensatro.tblprofile SET cldusername = icldusername, cldpassword = icldpassword, cldconnectstring = icldconnectstring,
+      cldcdslusername = icldcdslusername, cldcdslpassword = icldcdslpassword, cldcdslconnectstring = icldcdslconnectstring,
+      cldndslusername = icldndslusername, cldnsdlpassword = icldnsdlpassword, cldnsdlconnectstring = icldnsdlconnectstring,
+      cshowjobbingbrokerage = icshowjobbingbrokerage, nnumberofcheckers = innumberofcheckers;
+    oresult := '99Record Updated Successfully';
+  END IF;
 END $$;

@@ -48,6 +48,13 @@ Public Class WaitForm
         End Set
     End Property
 
+    ''' <summary>Shows (True) or closes (False) the window as Instance does, for the screens that set it through Loading.</summary>
+    Public WriteOnly Property Loading(Optional ByVal pCaption As Object = Nothing, Optional ByVal pOwner As Form = Nothing) As Object
+        Set(ByVal value As Object)
+            Instance(pCaption, pOwner) = value
+        End Set
+    End Property
+
     ''' <summary>The caption, as the screens that show the window through its Visible set it.</summary>
     Public WriteOnly Property Caption As String
         Set(ByVal value As String)

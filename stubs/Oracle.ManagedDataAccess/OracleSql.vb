@@ -10,7 +10,9 @@ Namespace Oracle.ManagedDataAccess.Client
     Friend Module OracleSql
         Private ReadOnly Masked As New Regex(ChrW(1) & "(\d+)" & ChrW(2))
         Private ReadOnly Bind As New Regex("(?<![:\w]):([A-Za-z_][\w$#]*|\d+)")
+        ' The first rewrite sends TRIM(x) as btrim(x), which db/120 also gives for a number or a date, as Oracle trims those.
         Private ReadOnly Rewrites As (Pattern As Regex, Replacement As String)() = {
+            (New Regex("(?<![\w.$#])TRIM\s*\((?!\s*(LEADING|TRAILING|BOTH)\b)", RegexOptions.IgnoreCase), "btrim("),
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.NEXTVAL\b", RegexOptions.IgnoreCase), "nextval('$1')"),
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.CURRVAL\b", RegexOptions.IgnoreCase), "currval('$1')"),
             (New Regex("(?<![\w.])SYSDATE\b(?!\s*\()", RegexOptions.IgnoreCase), "oracle.sysdate()"),

@@ -214,4 +214,25 @@ Public Class OtherMastersTests
             Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>The other menu items open their screens with no message: their lists and look-ups load.</summary>
+    <Theory>
+    <InlineData("mnuAccCategoryMaster", "frmAccCategoryMaster")>
+    <InlineData("mnudocmaster", "frmCmMaster")>
+    <InlineData("mnudocproofmaster", "frmCmProofMaster")>
+    <InlineData("mnuEmployee", "frmEmployee")>
+    <InlineData("mIntroducer", "frmIntroducerInfo")>
+    <InlineData("mnuproductmast", "FrmProductMaster")>
+    <InlineData("mnusubproduct", "FrmSubProductMaster")>
+    <InlineData("mnuProfileMaster", "frmProfileMaster")>
+    <InlineData("ProfileInfo", "frmProfileSetting")>
+    <InlineData("mnubravaNixsMaster", "FrmBravaNixsMaster")>
+    Public Sub MenuItemOpensItsScreen(item As String, screenName As String)
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
+        Dim shown = Doing(Sub() button.PerformClick(), DialogResult.OK)
+        Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed)
+        Leave((screen, button))
+        Assert.True(shown.Count = 0, String.Join(" | ", shown))
+    End Sub
 End Class
