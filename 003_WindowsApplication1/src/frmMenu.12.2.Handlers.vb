@@ -109,13 +109,6 @@ Partial Public Class frmMenu
         End Try
     End Sub
 
-    Private Sub mnubravaNixsMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubravaNixsMaster.ItemClick
-        Call MainformDisplay()
-        FrmBravaNixsMaster.MdiParent = Me
-        FrmBravaNixsMaster.Show()
-        mnubravaNixsMaster.Enabled = False
-    End Sub
-
     Private Sub mnuCDSLCourierMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLCourierMaster.ItemClick
         Call MainformDisplay()
         ' Each click creates a new form, so disabling the item is what keeps it to one window. The

@@ -389,7 +389,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         ''' <summary>The value of a cell; columns without a data field keep the values set on them.</summary>
-        Public Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
+        Private Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
             Dim r = GetRow(rowHandle)
             If r Is Nothing Then Return Nothing
             Dim field = FieldOf(column)
@@ -400,6 +400,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim values As Dictionary(Of String, Object) = Nothing
             If _unbound.TryGetValue(RowKey(r), values) AndAlso values.ContainsKey(field) Then Return values(field)
             Return Nothing
+        End Function
+
+        Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
+            Return GetRowCellValue(rowHandle, CObj(fieldName))
         End Function
 
         Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
