@@ -40,20 +40,82 @@ Module LdBrokerageMembers
         CatchOperations(ex, frm)
     End Sub
 
-    Friend Function ShowMessage(pcMsg As String, pcCaption As String, poButtons As MessageBoxButtons, poIcon As Object, pFrm As XtraForm) As DialogResult
+    Friend Function ShowMessage(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
         Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, CType(poIcon, MessageBoxIcon), pFrm)
     End Function
-    Friend Function ShowMessageBox(pcMsg As String, pcCaption As String, poButtons As MessageBoxButtons, poIcon As Object, pFrm As XtraForm) As DialogResult
+    Friend Function ShowMessageBox(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
         Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
     End Function
-    Friend Function LDMsgBox(pcMsg As String, pcCaption As String, poButtons As MessageBoxButtons, poIcon As Object, pFrm As XtraForm) As DialogResult
+    Friend Function LDMsgBox(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
         Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
     End Function
 
     Friend Function GetData(pcSql As String, poConnection As Object) As DataTable
         Return GetDataTable(pcSql)
     End Function
+    Friend Function CommonFetch(pcSql As String, pcEncrypt As String) As DataTable
+        Return GetDataTable(pcSql)
+    End Function
+
+    Friend Sub LD_ErrorNew(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Friend Sub CommonError(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    ''' <summary>A restricted role sees only Refresh and Browse; the seeded users have full rights.</summary>
+    Friend gbRestrictedRole As Boolean = False
+
+    ''' <summary>
+    ''' Joins a screen's controls with the help-text class TInfo (fields named as the controls), as the
+    ''' screens that name both classes do with ClsControlInfo; these name no help class, so none is shown.
+    ''' </summary>
+    Friend Sub SetDefaultValueAtLoad(Of TInfo)(poForm As FrmCore)
+        poForm.moClsControlInfo.SetControlInfo(Of TInfo, NoHelpTopics)(poForm)
+    End Sub
+
+    Friend Class NoHelpTopics
+    End Class
+
+    ''' <summary>The brokerage screens run in the full client, not in the read-only LD mode.</summary>
+    Friend gbLdMode As Boolean = False
+    Friend gnClientNo As String = String.Empty
+    ''' <summary>The slot of the procedure's result in its parameter list, and the connection slot it runs on.</summary>
+    Friend CCMOutputidx As Integer = 0
+    Friend garrOutParams() As String = {""}
+    Friend gaSchemaNames() As String = {""}
+    ''' <summary>The database the client logged in to (gcDataString(0)).</summary>
+    Friend ReadOnly Property gcServerName As String
+        Get
+            Return gcDataString(0)
+        End Get
+    End Property
+
+    Friend ReadOnly Property msSysDtToday As String
+        Get
+            Return Format(Now, "dd/MM/yyyy")
+        End Get
+    End Property
+
+    ''' <summary>Runs a save procedure of the ZENSATRO schema with the list its caller builds, as LD_ExecProcedure does.</summary>
+    Friend Function CommonExecSP(pcProcedure As String, parParams As ArrayList, pcDate As String, pnOutIndex As Integer, pcConnection As String, pnMode As Integer) As String
+        Return CStr(LD_ExecProcedure("ZENSATRO." & pcProcedure, parParams, gcUserId, gcUserPass, gcDataString(0), pnMode))
+    End Function
 End Module
+
+Namespace My
+    Partial Friend Module MyProject
+        Partial Friend NotInheritable Class MyForms
+            ''' <summary>The main form the screens name FrmMain is frmMenu.</summary>
+            Public ReadOnly Property FrmMain As frmMenu
+                Get
+                    Return frmMenu
+                End Get
+            End Property
+        End Class
+    End Module
+End Namespace
 
 Namespace Helpers
     Public Class OperationParameters
@@ -133,8 +195,46 @@ Class clsFirmDetsBL
 End Class
 Class OperationRoleController
 End Class
+''' <summary>The extra charge screen's operations: the table its code check looks in.</summary>
 Class CcmOp
+    Private ReadOnly moForm As Form
+    Public Sub New(poForm As Form)
+        moForm = poForm
+    End Sub
+    Public Function getTbl_Name(pcPrefix As String, pcSuffix As String) As String
+        Return pcPrefix & "tblldextracharge" & pcSuffix
+    End Function
 End Class
+''' <summary>
+''' The slab grid checks of the delivery device brokerage screen, under the names it calls them:
+''' JobBrokGridValidation's.
+''' </summary>
+Class ZensaTroFormType
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Sub CommonAfterOperation()
+        CommonGridView_Operation()
+    End Sub
+    Public Function ValidateKeyPressForNullAndRange_Grid(pbAllRows As Boolean, pcColEnd As String, pnMax As Double) As Boolean
+        Return ValidateEndRs(pbAllRows, pcColEnd, pnMax)
+    End Function
+    Public Function ValidateKeyPressForNullAndRange_Grid(pbAllRows As Boolean, pbFocusCol As Boolean, pcColName As String, pcCaption As String) As Boolean
+        Return ValidateOtherCols_Brokerage(pbAllRows, pbFocusCol, pcColName, pcCaption)
+    End Function
+    Public Function ValidateKeyPressForNullAndRange_Grid(pbAllRows As Boolean, pcColRate As String, pcColRateCaption As String, pcColStart As String, pcColEnd As String, pnMax As Double) As Boolean
+        Return ValidateEndRs(pbAllRows, pcColEnd, pnMax) AndAlso ValidateStartAndEnd("End amount must be more than the start amount.", pcColStart, pcColEnd, pbAllRows) AndAlso
+               ValidateOtherCols_Brokerage(pbAllRows, True, pcColRate, pcColRateCaption)
+    End Function
+    Public Function ValidateEndVal(pcMessage As String, pcColStart As String, pcColEnd As String, pbAllRows As Boolean) As Boolean
+        Return ValidateStartAndEnd(pcMessage, pcColStart, pcColEnd, pbAllRows)
+    End Function
+    Public Function ValidateNewRowOfGrid(poGridView As GridView, pcColEnd As String) As ValidateParameters
+        Return FindMaxValueRow(poGridView, pcColEnd)
+    End Function
+End Class
+
 Class frmPopupDeviationBrok
 End Class
 Class LdamUtilityEntryFifo

@@ -28,7 +28,7 @@ Partial Public Class frmDeliveryDeviceBrok
         MyBase.ClearForm(e, grVwFirmDetails)
         ' e must be a CcmKeyEventArgs or DirectCast throws. The slab form is reset only when the
         ' Ctrl flag is set.
-        If DirectCast(e, CcmKeyEventArgs).ICtlKey Then
+        If DirectCast(e, CcmKeyEventArgs).mbClearYes Then
             pDmForm.CommonAfterOperation()
         End If
     End Sub

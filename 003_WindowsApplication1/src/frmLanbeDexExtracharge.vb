@@ -116,7 +116,7 @@ Public Class frmLanbeDexExtracharge : Inherits FrmLdBase
         MyBase.ClearForm(e, grVwFirmDetails)
         ' Only lock the slab grid when the base class actually cleared the form; otherwise the
         ' current edit state is kept.
-        If Not CType(e, CcmKeyEventArgs).pbClearForm Then
+        If Not CType(e, CcmKeyEventArgs).mbClearYes Then
             Exit Sub
         End If
 

@@ -147,16 +147,6 @@ Partial Public Class frmMenu
         frmComRptLet.Show()
     End Sub
 
-    Private Sub mnuExtraChargeMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuExtraChargeMast.ItemClick
-        MainformDisplay()
-        ' This flag is module level and shared with other callers. It is cleared so the menu path
-        ' does not inherit a value left set elsewhere.
-        mbCalledFrombrokslabverify = False
-        frmLanbeDexExtracharge.MdiParent = Me
-        frmLanbeDexExtracharge.Show()
-        mnuExtraChargeMast.Enabled = False
-    End Sub
-
     Private Sub mnuTerminalBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTerminalBrok.ItemClick
         MainformDisplay()
         ' Both shared flags are cleared for the same reason before the plain menu path opens the

@@ -27,4 +27,14 @@ Partial Public Class frmMenu
         mnuldfamily.Enabled = False
     End Sub
 
+    Private Sub mnuExtraChargeMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuExtraChargeMast.ItemClick
+        MainformDisplay()
+        ' This flag is module level and shared with other callers. It is cleared so the menu path
+        ' does not inherit a value left set elsewhere.
+        mbCalledFrombrokslabverify = False
+        frmLanbeDexExtracharge.MdiParent = Me
+        frmLanbeDexExtracharge.Show()
+        mnuExtraChargeMast.Enabled = False
+    End Sub
+
 End Class

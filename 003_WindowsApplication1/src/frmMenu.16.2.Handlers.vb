@@ -126,17 +126,6 @@ Partial Public Class frmMenu
         mnuUtiProductPermission.Enabled = False
     End Sub
 
-    Private Sub mnuDeliveryDeviceBrok_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDeliveryDeviceBrok.ItemClick
-        MainformDisplay()
-        ' These flags are shared and cleared on each menu launch, so a True left by an earlier
-        ' opening does not carry into this brokerage screen.
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDeliveryDeviceBrok.MdiParent = Me
-        frmDeliveryDeviceBrok.Show()
-        mnuDeliveryDeviceBrok.Enabled = False
-    End Sub
-
     Private Sub mnuNormalDeviceBrok_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNormalDeviceBrok.ItemClick
         MainformDisplay()
         ' These are the same shared flags, cleared for the same reason before the normal brokerage

@@ -38,4 +38,15 @@ Partial Public Class frmMenu
         mnuRiskReasonMaster.Enabled = True
     End Sub
 
+    Private Sub mnuDeliveryDeviceBrok_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDeliveryDeviceBrok.ItemClick
+        MainformDisplay()
+        ' These flags are shared and cleared on each menu launch, so a True left by an earlier
+        ' opening does not carry into this brokerage screen.
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDeliveryDeviceBrok.MdiParent = Me
+        frmDeliveryDeviceBrok.Show()
+        mnuDeliveryDeviceBrok.Enabled = False
+    End Sub
+
 End Class

@@ -4,7 +4,7 @@ Imports Resources
 
 Partial Public Class clsLdmasterdetails
 
-    Public Function getDeliveryDeviceBrok(ByVal loclsconnect As clsconnection, ByVal tnAngleselection As Integer, ByVal tcBrokcode As String, ByVal tcFirm As String, ByVal tcBrokslabverify As String, Optional gcksinsql As String = "0") As String
+    Public Function getDeliveryDeviceBrok(ByVal loclsconnect As clsconnection, ByVal tnAngleselection As Integer, Optional ByVal tcBrokcode As String = "", Optional ByVal tcFirm As String = "", Optional ByVal tcBrokslabverify As String = "", Optional gcksinsql As String = "0") As String
         Dim c_sqlquery As String = String.Empty
         Select Case tnAngleselection
             Case 1

@@ -27,6 +27,7 @@ Public Class LdBrokerageTests
     <InlineData("mnucarryBrok", "frmDisplayCarrybrok")>
     <InlineData("mnuConScripBrok", "frmDisplayConScripBrok")>
     <InlineData("mnuutisubbrok", "frmUtisubbrokerMast")>
+    <InlineData("mnuExtraChargeMast", "frmLanbeDexExtracharge")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
