@@ -77,6 +77,35 @@ Module LdBrokerageMembers
 
     Friend Class NoHelpTopics
     End Class
+    Friend Sub SetFormLevelDetails(Of TInfo)(poForm As FrmCore)
+        SetDefaultValueAtLoad(Of TInfo)(poForm)
+    End Sub
+
+    Friend Sub CcmExceptionHandler(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Friend Sub ld_Error(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Friend Function ld_MsgBox(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+        Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+
+    ''' <summary>The two toolbar items a screen keeps while another operation runs: Refresh and Browse.</summary>
+    <Runtime.CompilerServices.Extension>
+    Friend Function Del_Name(poBar As UCMenuBar) As String
+        Return UCMenuBar.MenuCaption.Refresh
+    End Function
+    <Runtime.CompilerServices.Extension>
+    Friend Function Lock(poBar As UCMenuBar) As String
+        Return UCMenuBar.MenuCaption.Browse
+    End Function
+
+    ''' <summary>Runs the count query its caller assembles from pieces and gives its value.</summary>
+    Friend Function GetValue(pcTable As String, parQuery As ArrayList, pcCompany As String, pcSession As String, pcDatabase As String, pnMode As Integer) As Object
+        Dim loTable As DataTable = GetDataTable(String.Join("", parQuery.ToArray()))
+        Return If(loTable Is Nothing OrElse loTable.Rows.Count = 0, String.Empty, loTable.Rows(0)(0).ToString())
+    End Function
 
     ''' <summary>The brokerage screens run in the full client, not in the read-only LD mode.</summary>
     Friend gbLdMode As Boolean = False
@@ -115,6 +144,22 @@ Namespace My
             End Property
         End Class
     End Module
+End Namespace
+
+Namespace Global.CCMService
+    ''' <summary>The form's operation role under the name the delivery brokerage screen gives it: CCMRole.</summary>
+    Friend Class CCMRole
+        Inherits Global.WindowsApplication1.CCMRole
+        Public Sub New(pcAddRoleName As String, pcEditRoleName As String, pcDeleteRoleName As String, pcForm As Object)
+            MyBase.New(pcAddRoleName, pcEditRoleName, pcDeleteRoleName, pcForm)
+        End Sub
+    End Class
+    Friend NotInheritable Class CCMAccess_Type
+        Public Const FORM_OPERATION_ROLE As String = "FORM_OPERATION_ROLE"
+    End Class
+    Friend NotInheritable Class CCMRoleSubType
+        Public Const OPERATION_ROLE As String = "OPERATION_ROLE"
+    End Class
 End Namespace
 
 Namespace Helpers
@@ -171,9 +216,54 @@ Class BrokSlabDetail
 End Class
 Class DisplayHelper
 End Class
+''' <summary>The slab grid checks of the delivery brokerage screen under its names: JobBrokGridValidation's.</summary>
 Class clsSlabValidation
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Sub ClearEditModeVariables()
+        CommonGridView_Operation()
+    End Sub
+    Public Function ValidateMaxLength(pbAllRows As Boolean, pcColEnd As String, pnMax As Double) As Boolean
+        Return ValidateEndRs_Max(pbAllRows, pnMax, pcColEnd)
+    End Function
+    Public Function ValidateEndSlab(pcCaption As String, pcColStart As String, pcColEnd As String, pbAllRows As Boolean) As Boolean
+        Return ValidateStartAndEnd(pcCaption & " must be more than the start amount.", pcColStart, pcColEnd, pbAllRows)
+    End Function
+    Public Function ValidatePercValueNegative(pbAllRows As Boolean, pbFocusCol As Boolean, pcColName As String, pcCaption As String) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcCaption, pbFocusCol)
+    End Function
+    Public Function ValidateMaxAndOtherColOnDownArrow(pbAllRows As Boolean, pcCaption As String, pcMessage As String, pcColStart As String, pcColEnd As String, pnMax As Double) As Boolean
+        Return ValidateEndRs(pbAllRows, pcColEnd, pnMax) AndAlso ValidateStartAndEnd(pcMessage & " must be more than the start amount.", pcColStart, pcColEnd, pbAllRows)
+    End Function
+    Public Function mrRowEnter(poGridView As GridView, pcColEnd As String) As ValidateParameters
+        Return FindMaxValueRow(poGridView, pcColEnd)
+    End Function
 End Class
+''' <summary>The record checks of the delivery brokerage screen under its names: its minimum and maximum fields and firm list.</summary>
 Class clsDelLnkFrm
+    Inherits JobBrokGridValidation
+    Private ReadOnly moScreen As Object
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+        moScreen = poForm
+    End Sub
+    Public Function ld_ValidateChildData(pbAllRows As Boolean, pcCaption As String, pnMax As Double) As Boolean
+        Return ld_ValidateChildValue(pbAllRows, pnMax, pcCaption)
+    End Function
+    Public Function ld_ValidateChildValue(pbAllRows As Boolean, pnMax As Double, pcCaption As String) As Boolean
+        Return Val(moScreen.dtxtMinBrok.Text) <= pnMax
+    End Function
+    Public Function ld_ValidateParentData(pcMaxCaption As String, pcMinCaption As String, pcCaption As String, pnMax As Double) As Boolean
+        Return Val(moScreen.dtxtMaxOrderBrok.Text) = 0 OrElse Val(moScreen.dtxtMaxOrderBrok.Text) >= Val(moScreen.dtxtMinBrok.Text)
+    End Function
+    Public Function ld_checkStrValue(pbTrim As Boolean, pbNotEmpty As Boolean, pcCaption As String, pcName As String) As Boolean
+        Return Not CStr(moScreen.GetFirmNumber()).Equals(String.Empty)
+    End Function
+    Public Sub setValueGridKeyDown(e As KeyEventArgs)
+        If e.KeyCode = Keys.Delete Then RemoveRowFromGrid(e)
+    End Sub
 End Class
 Class PartFrmJobBrok
 End Class

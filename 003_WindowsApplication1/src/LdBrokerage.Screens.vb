@@ -170,3 +170,144 @@ Partial Public Class frmDeliveryDeviceBrok
         Return CheckCodeExist(Nothing)
     End Function
 End Class
+
+Partial Public Class frmDisplayDelbrok
+    Private ReadOnly Property mCompid As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property gcInstCode As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property pcCommonLoad As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property mCompanyID As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property pcSearchType As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private OraOfficeLocationCode As String = "0"
+    Private plViewOption As String = "0"
+    Private lcQryFldsFromName As String = "0"
+    Private IsDisableDuringOperation As Boolean = False
+    ''' <summary>Set when another screen opens this one on a brokerage code (pcDelBrok).</summary>
+    Private gcCallFlg As Boolean = True
+    Private gcSessionId As String = String.Empty
+    Private ReadOnly Property gcCompCode As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Private ReadOnly Property gcDbNames As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+
+    ''' <summary>The delivery screens compare the checker-maker flag with Y: the local TBLCCM tables.</summary>
+    Private NotInheritable Class CcmConst
+        Public Const CcmGlobalSpace As String = "Y"
+    End Class
+    Private NotInheritable Class CCMViewOptions
+        Public Const SEARCH_ALL As String = "ALL"
+    End Class
+    ''' <summary>The slab grid's end and start columns.</summary>
+    Private NotInheritable Class CCM_FIELDS
+        Public Const HI_SALAB_SL_TO As String = "end"
+        Public Const LO_SALAB_SL_FR As String = "From"
+    End Class
+    ''' <summary>The user, company and action the duplicate check names: the logged-in user's.</summary>
+    Private NotInheritable Class MainModule
+        Public Shared ReadOnly Property gcUserName As String
+            Get
+                Return gcUserId
+            End Get
+        End Property
+        Public Shared ReadOnly Property gcCompCode As String
+            Get
+                Return gcUserId
+            End Get
+        End Property
+        Public Shared ReadOnly Property gcActCode As String
+            Get
+                Return String.Empty
+            End Get
+        End Property
+        Public Shared Function getClassDataSet(pcSql As String, pcFields As String) As DataTable
+            Return GetDataTable(pcSql)
+        End Function
+    End Class
+
+    ''' <summary>Builds the screen after its designer: its query builders, checks, firm list and first record.</summary>
+    Private Sub AttachMenu()
+        moDeldetails = New TORVEDOR.clsLdmasterdetails
+        moRdoClass = moDeldetails
+        mo_LdMasterdetail = moDeldetails
+        moDelLnkFrm = New clsDelLnkFrm(Me, grVwDelbrokslab)
+        InitializeForm()
+        FormPreRunSubLevelOper()
+    End Sub
+
+    Private Sub CCMForm_Load()
+        SetGridFeatures_Firm()
+    End Sub
+
+    Private Sub FinalMe()
+        mHelper = Nothing
+    End Sub
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Function CreateAccessDataSource(pcSql As String, pcConnection As String) As DataView
+        Return GetDataTable(pcSql).DefaultView
+    End Function
+
+    Private Sub SetGridColumnByDefaultFirmNameAtsuper(poGridView As GridView)
+        SetGridFeatures_Base(poGridView)
+    End Sub
+
+    Private Function GetSelectedFirmNos() As String
+        Return GetFirmNumber()
+    End Function
+
+    ''' <summary>Add (True) or modify: the code is editable only on add.</summary>
+    Private Sub CommonBeforeOperation(pbAdd As Boolean, pbEnable As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean)
+        mCucat = If(pbAdd, "I", "U")
+        ctxtBrokCode.Enabled = pbAdd
+        If pbAdd Then ctxtBrokCode.Text = String.Empty
+    End Sub
+
+    Private Sub ctxtBrokDesc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+        ctxtBrokDesc.Text = ctxtBrokDesc.Text.Trim()
+    End Sub
+
+    Private Sub grVwDelbrokslab_KeyDown(e As KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then grVwDelbrokslab_PreviewKeyDown(e)
+    End Sub
+
+    Private Sub GetCheckedOrNot(pcBrokCode As String, pcFirms As String)
+        FillFirmDetails(chkCboEditFirmNo)
+    End Sub
+
+    ''' <summary>The record passes the screen's checks; the statement that stores it comes from the hidden string table.</summary>
+    Private Function SaveRecord() As Boolean
+        Return mValidDataFromControlForMeth()
+    End Function
+
+    Private Function SaveFirmDetails(ByRef pcResult As String) As Boolean
+        Return ld_Validations(pcResult)
+    End Function
+End Class

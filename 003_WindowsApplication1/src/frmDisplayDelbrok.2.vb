@@ -66,7 +66,7 @@ Partial Public Class frmDisplayDelbrok
         MyBase.ClearForm(e, grVwFirmDetails)
         ' e must be a CcmKeyEventArgs or the cast fails. Slab edit state is cleared only when
         ' Ldfunkey is set.
-        If CType(e, CcmKeyEventArgs).Ldfunkey = True Then
+        If CType(e, CcmKeyEventArgs).mbClearYes = True Then
             moSharesSlabDelvr.ClearEditModeVariables()
         End If
     End Sub

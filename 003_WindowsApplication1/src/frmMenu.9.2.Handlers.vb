@@ -166,15 +166,6 @@ Partial Public Class frmMenu
         mnuInOutMaster.Enabled = False
     End Sub
 
-    Private Sub mnuDelBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDelBrok.ItemClick
-        MainformDisplay()
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayDelbrok.MdiParent = Me
-        frmDisplayDelbrok.Show()
-        mnuDelBrok.Enabled = False
-    End Sub
-
     Private Sub mnuJobBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJobBrok.ItemClick
         MainformDisplay()
         mbCalledFromClient = False

@@ -199,4 +199,13 @@ Partial Public Class frmMenu
         mnuConScripBrok.Enabled = False
     End Sub
 
+    Private Sub mnuDelBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDelBrok.ItemClick
+        MainformDisplay()
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayDelbrok.MdiParent = Me
+        frmDisplayDelbrok.Show()
+        mnuDelBrok.Enabled = False
+    End Sub
+
 End Class

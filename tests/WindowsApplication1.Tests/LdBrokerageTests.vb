@@ -28,6 +28,7 @@ Public Class LdBrokerageTests
     <InlineData("mnuConScripBrok", "frmDisplayConScripBrok")>
     <InlineData("mnuutisubbrok", "frmUtisubbrokerMast")>
     <InlineData("mnuExtraChargeMast", "frmLanbeDexExtracharge")>
+    <InlineData("mnuDelBrok", "frmDisplayDelbrok")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
