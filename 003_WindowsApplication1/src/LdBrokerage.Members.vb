@@ -46,6 +46,9 @@ Module LdBrokerageMembers
     Friend Function ShowMessageBox(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
         Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
     End Function
+    Friend Function CCMMsgBox(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+        Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
     Friend Function LDMsgBox(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
         Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
     End Function
@@ -81,6 +84,9 @@ Module LdBrokerageMembers
         SetDefaultValueAtLoad(Of TInfo)(poForm)
     End Sub
 
+    Friend Sub LDErrorMsg(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
     Friend Sub CcmExceptionHandler(ex As Exception, frm As Object)
         CatchOperations(ex, frm)
     End Sub
@@ -265,11 +271,75 @@ Class clsDelLnkFrm
         If e.KeyCode = Keys.Delete Then RemoveRowFromGrid(e)
     End Sub
 End Class
+''' <summary>The normal brokerage screen's code check: its code column in the brokerage master.</summary>
 Class PartFrmJobBrok
+    Private ReadOnly moForm As Form
+    Public Sub New(poForm As Form)
+        moForm = poForm
+    End Sub
+    Public Function GetColumnName(pcPrefix As String, pcSuffix As String) As String
+        Return pcPrefix & "BrokCode" & pcSuffix
+    End Function
 End Class
+
+''' <summary>The slab checks of the normal brokerage screen under its names: JobBrokGridValidation's.</summary>
 Class clsBrokerageBL
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Function CheckSlabWrongInput(pbAllRows As Boolean, pcColEnd As String, pbFocusCol As Boolean) As Boolean
+        Return ValidateEndRs_Min(pbAllRows, pcColEnd, pbFocusCol)
+    End Function
+    Public Function CheckSlabWrongInput(pbAllRows As Boolean, pbFocusCol As Boolean, pcColName As String, pcCaption As String) As Boolean
+        Return ValidateOtherCols_Brokerage(pbAllRows, pbFocusCol, pcColName, pcCaption)
+    End Function
+    Public Function CheckSlabWrongInput(pbAllRows As Boolean, pcColName As String, pcCaption As String, Optional pbFocusCol As Boolean = True) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcCaption, pbFocusCol)
+    End Function
+    Public Function CheckSlabWrongInput(pbAllRows As Boolean, pnMax As Double, pcColEnd As String) As Boolean
+        Return ValidateEndRs_Max_OnSave(pbAllRows, pnMax, pcColEnd)
+    End Function
+    Public Function CheckSlabrangeWrongInput(pcMessage As String, pcColStart As String, pcColEnd As String, pbAllRows As Boolean) As Boolean
+        Return ValidateStartAndEnd(pcMessage & " must be below the end amount.", pcColStart, pcColEnd, pbAllRows)
+    End Function
+    Public Function CheckSlabWrongInput_d2(pbAllRows As Boolean, pbFocusCol As Boolean) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, "D2", "Delivery square-up brokerage", pbFocusCol)
+    End Function
+    Public Function CheckSlabWrongInput_OpenPos(pbAllRows As Boolean, pbFocusCol As Boolean) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, "TOpen", "Open position brokerage", pbFocusCol)
+    End Function
 End Class
+
+''' <summary>The normal brokerage screen's row check before the focus leaves a slab row.</summary>
 Class clsGridValidation
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Sub VerifyBeforeGrdRowChanged(e As KeyEventArgs)
+        If e.KeyCode = Keys.Down AndAlso Not ValidateEndRs_Min(False, "End", True) Then e.Handled = True
+        If e.KeyCode = Keys.Delete Then RemoveRowFromGrid(e)
+    End Sub
+End Class
+
+''' <summary>The current-row checks and the previous slab the normal brokerage screen adds a row after.</summary>
+Class CommonFrmFunc
+    Inherits JobBrokGridValidation
+    Private ReadOnly moScreen As Object
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+        moScreen = poForm
+    End Sub
+    Public Sub TxtFocus()
+        moScreen.ctxtBrokCode.Focus()
+    End Sub
+    Public Function ValidateCurrentRow(pbAllRows As Boolean, pcA As String, pcB As String, pcC As String, pcD As String, pnMax As Double) As Boolean
+        Return ValidateEndRs(pbAllRows, "End", pnMax)
+    End Function
+    Public Function FindPrevCol(poGridView As GridView, pcColName As String) As ValidateParameters
+        Return FindMaxValueRow(poGridView, If(pcColName = String.Empty, "End", pcColName))
+    End Function
 End Class
 Class SearchAssignHelper
 End Class
@@ -322,6 +392,33 @@ Class ZensaTroFormType
     End Function
     Public Function ValidateNewRowOfGrid(poGridView As GridView, pcColEnd As String) As ValidateParameters
         Return FindMaxValueRow(poGridView, pcColEnd)
+    End Function
+End Class
+
+''' <summary>
+''' The brokerage-schema service the normal brokerage screen saves through (ExecuteSchema) is another
+''' program's server and no part of this one: each call answers that it is not served.
+''' </summary>
+Class BrokerageSchemaClient
+    Public Function ExecuteSchema(pcSchema As String, parFields As ArrayList, pcCurrency As String, pcService As String, pcConnection As String, pnMode As Integer) As SchemaResult
+        Return New SchemaResult("98Error: the brokerage service " & pcSchema & " is not part of this program")
+    End Function
+End Class
+
+''' <summary>A reply of the brokerage-schema service: its status and messages.</summary>
+Class SchemaResult
+    Private ReadOnly mcText As String
+    Public Sub New(pcText As String)
+        mcText = pcText
+    End Sub
+    Public Function GetValue(pnStart As Integer, pnLength As Integer) As String
+        Return mcText.Substring(pnStart, pnLength)
+    End Function
+    Public Function GetValue(pnPart As Integer) As Object
+        Return If(pnPart = 0, CObj(Not mcText.StartsWith("99")), CObj(New String() {mcText}))
+    End Function
+    Public Overrides Function ToString() As String
+        Return mcText
     End Function
 End Class
 

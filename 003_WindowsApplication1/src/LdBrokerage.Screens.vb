@@ -311,3 +311,207 @@ Partial Public Class frmDisplayDelbrok
         Return ld_Validations(pcResult)
     End Function
 End Class
+
+Partial Public Class frmDisplayJobBrok
+    Private objCommonFrmFunc As CommonFrmFunc
+    Private ReadOnly Property mcHoCode As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property Domain As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property msShowBox As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private BhavcopyDb As String = "0"
+    Private gceZensaTro As String = "0"
+    Private SwitchUAT As String = "LD"
+    Private IsAccEnrolled As Boolean = False
+    ''' <summary>Set when another screen opens this one on a brokerage code (pcJobBrok).</summary>
+    Private gbOpenFromLink As Boolean = True
+    Private Const FREETEXTDELIM As String = "~"
+    Private Const CTXTDELIM As String = "|"
+    Private Const ZeroVal As String = "0"
+    Private Const ZeroStr As String = "0.00"
+    Private Const ColonSign As String = ":"
+    Private Const SUCCESSUSCASE As String = "99"
+    Private Const firmmsg As String = "Firm No cannot be empty"
+    Private Const BROKCODE_TOOLTIPMSG As String = "Brokerage Code cannot be empty"
+    Private Const Brokname_msg As String = "Brokerage Name cannot be empty"
+    ' The field names of the brokerage record the save sends, each followed by its value.
+    Private Const AUTHENTICATED As String = "Firms="
+    Private Const TASKSCOMMISSION As String = "Year="
+    Private Const USERCUCAT As String = "Mode="
+    Private Const BROKCODE As String = "BrokCode="
+    Private Const BROK_NAME As String = "BrokName="
+    Private Const BROK_MINRATE As String = "MinBrok="
+    Private Const BROK_MINTOTAL As String = "MinTotalBrok="
+    Private Const BROk_MINAPP As String = "MinApplicability="
+    Private Const SECSLAB As String = "Slabs="
+    Private Const SAVEDTIME As String = "SavedBy="
+    Private Const BROK_MAXAMT As String = "MaxOrderBrok="
+    Private Const SCHCURRENCY As String = "Currency="
+    Private Const BROK_FARMONMINI As String = "FarMonthMini="
+    Private Const BROK_minorderper As String = "MinOrderPer="
+    Private Const BROK_FOMAXBROK As String = "FOMaxBrok="
+    Private Const BROK_MINTOTALCASHBROK As String = "MinTotalCashBrok="
+    Private Const BROK_MAXORDERPERLEG_2 As String = "MaxOrderBrokLeg2="
+    Private Const BROK_TOTALBROKPERLEG_2 As String = "TotalBrokLeg2="
+    Private Const BROK_OPEN_BROKERAGE As String = "OpenBrok="
+    Private Const BROK_LOTWISE_BROK As String = "LotwiseBrok="
+    Private ServicesType As String = "0"
+    Private ReadOnly Property DataSecurity As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ReadOnly Property LoginDate As String
+        Get
+            Return Format(Now, "yyyyMMdd")
+        End Get
+    End Property
+    Private ReadOnly oCCMCltFact As New BrokerageSchemaClient
+
+    Private NotInheritable Class ApplicationConstants
+        Public Const APPLICATIONCABINETNAME As String = "ZENSATRO"
+    End Class
+    Private NotInheritable Class ApplicationCodeTable
+        Public Const Brok_Default As String = "IsDefault="
+    End Class
+    Private NotInheritable Class Constants
+        Public Const ERRORSTATUS As Integer = 0
+        Public Const ERRORCODES As Integer = 1
+    End Class
+    Private NotInheritable Class ResMsg
+        Public Const rsErrSaveRecord As String = "Record Saved Successfully"
+    End Class
+    Private NotInheritable Class eZensaTro
+        Public Const ZensaTroLive As String = "Y"
+    End Class
+    ''' <summary>The user's brokerage-scheme mode (U: update) and currency the save sends.</summary>
+    Private NotInheritable Class oVariables
+        Public Const Brokshm As String = "I"
+        Public Const Currency As String = "INR"
+    End Class
+    Private NotInheritable Class frmAutomate
+        Public Shared ReadOnly Property MnuBarUser As frmMenu
+            Get
+                Return My.Forms.frmMenu
+            End Get
+        End Property
+    End Class
+    ''' <summary>The columns of the brokerage record and slab grid and the screen's modes.</summary>
+    Private NotInheritable Class LDConst
+        Public Const LBJobBrkCode As String = "BrokCode"
+        Public Const LBJobBrkName As String = "BrokName"
+        Public Const LBMinBrok As String = "MinBrok"
+        Public Const LBMinTotalBrok As String = "MinTotalBrok"
+        Public Const LBMinApplicability As String = "MinApplicability"
+        Public Const LBMaxOrderBrok As String = "MaxOrderBrok"
+        Public Const LBFarMonthMini As String = "FarMonthMini"
+        Public Const LBMinOrderPer As String = "MinOrderPer"
+        Public Const LBFOMaxBrok As String = "FOMaxBrok"
+        Public Const LBMaxOrdBrokLeg2 As String = "MaxOrdBrokLeg2"
+        Public Const LBTotBrokLeg2 As String = "TotBrokLeg2"
+        Public Const LBOpenBrok As String = "OpenBrok"
+        Public Const LBLotwiseBrok As String = "LotwiseBrok"
+        Public Const LBSetAsDefault As String = "IsDefault"
+        Public Const Maker As String = "Maker"
+        Public Const Checker As String = "Checker"
+        Public Const Status As String = "Status"
+        Public Const FirmNo As String = "FirmNumber"
+        Public Const LBUpper2 As String = "End"
+        Public Const LBLower2 As String = "Start"
+        Public Const includechecbox As String = "ISSELECT"
+        Public Const SetfalseWithfalseValue As Boolean = False
+        Public Const simulationPartyCaption As String = "Y"
+        Public Const AddModeCaption As String = "I"
+        Public Const EditModeCaption As String = "U"
+        Public Const AlwaysStatusA As String = "A"
+        Public Const DecRetStrReplace As String = ":"
+        Public Const JobBrokCodePreWhere As String = "BrokCode = '"
+        Public Const JobBrokRoleModule As String = "JOBBROKADD"
+        Public Const JobBrokRoleForm As String = "JOBBROKEDIT"
+        Public Const JobBrokRoleCaption As String = "JOBBROKDEL"
+    End Class
+    ''' <summary>The query builder and the helpers of the normal brokerage screen: TORVEDOR's and the program's own.</summary>
+    Private NotInheritable Class General
+        Public Shared ReadOnly Property spDisplayJobBrok2 As TORVEDOR.clsconnection
+            Get
+                Return LdSession
+            End Get
+        End Property
+        Public Shared Sub ComErr(ex As Exception, frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+        Public Shared Sub setCurrentDoKey(poGridView As GridView)
+            poGridView.OptionsBehavior.Editable = False
+        End Sub
+        Public Shared Function FillRecordSet(pcSql As String, pcConnection As String) As DataView
+            Return LdBrokerageMembers.GetData(pcSql, pcConnection).DefaultView
+        End Function
+    End Class
+    Private NotInheritable Class GridLayoutHelper
+        Public Shared Sub RestoreLayout(Of TInfo)(poForm As FrmCore)
+            SetDefaultValueAtLoad(Of TInfo)(poForm)
+        End Sub
+    End Class
+    Private ReadOnly Property SpQueries As TORVEDOR.clsLdmasterdetails
+        Get
+            Return ldMasterDet
+        End Get
+    End Property
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Overloads Function GetDataTable(pcSql As String, pcConnection As String) As DataTable
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection)
+    End Function
+
+    ''' <summary>Builds the screen after its designer: the query builders, the slab checks, the firm list and the first record.</summary>
+    Private Sub SetupForm()
+        moJobBrokTrn = ldMasterDet
+        objbl = New clsBrokerageBL(Me, grVwJobbbrokslab)
+        moGridValidation = New clsGridValidation(Me, grVwJobbbrokslab)
+        InitLocalVar()
+    End Sub
+
+    Private Sub ResetControls()
+        SetFormInitial()
+    End Sub
+
+    Private Sub DisplayJobBrokSlab(pcBrokCode As String, pcFirmNo As String)
+        FillJobBrokSlab(pcBrokCode, pcFirmNo)
+    End Sub
+
+    ''' <summary>Add opens the fields with an empty code, modify opens them on the record shown.</summary>
+    Private Sub SetNavigationFlag(pbAdd As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean)
+        mCucat = If(pbAdd, LDConst.AddModeCaption, LDConst.EditModeCaption)
+        ctxtBrokCode.Enabled = pbAdd
+        If pbAdd Then ctxtBrokCode.Text = String.Empty
+    End Sub
+
+    Private Sub SetFocusedColumnAfterError(e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs)
+        grVwJobbbrokslab_FocusedColumnChanged(e)
+    End Sub
+
+    Private Sub SetPriviousAfterError(e As KeyEventArgs)
+        If e.KeyCode = Keys.Insert Then insertrow(e)
+    End Sub
+
+    Private Function CheckRecordValidations() As Boolean
+        Return SchedulecheckControls()
+    End Function
+
+    Private Function SaveUpdateRecord(ByRef pcResult As String) As Boolean
+        Return SchFunction_1(pcResult)
+    End Function
+End Class

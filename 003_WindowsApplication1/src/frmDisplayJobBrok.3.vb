@@ -39,7 +39,7 @@ Partial Public Class frmDisplayJobBrok
     Public Overrides Sub ClearForm(ByVal e As System.Windows.Forms.KeyEventArgs, ByRef grVwFirmDetails As GridView)
         MyBase.ClearForm(e, grVwFirmDetails)
         ' DirectCast throws unless the caller passes a CcmKeyEventArgs.
-        If DirectCast(CObj(e), CcmKeyEventArgs).CloseForm Then
+        If DirectCast(CObj(e), CcmKeyEventArgs).mbClearYes Then
             objCommonFrmFunc.TxtFocus()
         End If
 

@@ -166,15 +166,6 @@ Partial Public Class frmMenu
         mnuInOutMaster.Enabled = False
     End Sub
 
-    Private Sub mnuJobBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJobBrok.ItemClick
-        MainformDisplay()
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayJobBrok.MdiParent = Me
-        frmDisplayJobBrok.Show()
-        mnuJobBrok.Enabled = False
-    End Sub
-
     Private Sub mnuTurnoverBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTurnoverBrok.ItemClick
         MainformDisplay()
         mbCalledFromClient = False

@@ -208,4 +208,13 @@ Partial Public Class frmMenu
         mnuDelBrok.Enabled = False
     End Sub
 
+    Private Sub mnuJobBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJobBrok.ItemClick
+        MainformDisplay()
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayJobBrok.MdiParent = Me
+        frmDisplayJobBrok.Show()
+        mnuJobBrok.Enabled = False
+    End Sub
+
 End Class

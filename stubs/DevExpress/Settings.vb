@@ -105,6 +105,7 @@ Namespace DevExpress.XtraEditors.Controls
         Style14
         Style15
         Style16
+        Style3D
     End Enum
 
     Public Enum PopupBorderStyles

@@ -29,6 +29,7 @@ Public Class LdBrokerageTests
     <InlineData("mnuutisubbrok", "frmUtisubbrokerMast")>
     <InlineData("mnuExtraChargeMast", "frmLanbeDexExtracharge")>
     <InlineData("mnuDelBrok", "frmDisplayDelbrok")>
+    <InlineData("mnuJobBrok", "frmDisplayJobBrok")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
