@@ -208,6 +208,57 @@ Friend Class CCMGLOBALS
 End Class
 
 Namespace Global.A
+    ''' <summary>The turnover brokerage slab grid's columns.</summary>
+    Friend NotInheritable Class Col
+        Public Const Start As String = "Start"
+        Public Const EndC As String = "EndRange"
+        Public Const JobBrok As String = "JobBrok"
+        Public Const StartBrok As String = "JobBrokRs"
+        Public Const DeliveryBrok As String = "DelBrok"
+        Public Const EndBrok As String = "DelBrokRs"
+        Public Const JobShare As String = "JobShare"
+        Public Const Increment As String = "JobShareRs"
+        Public Const DeliveryShare As String = "DelShare"
+        Public Const [End] As String = "DelShareRs"
+        Public Const Type As String = "Type"
+        Public Const Status As String = "Status"
+    End Class
+    ''' <summary>The turnover brokerage screen's messages and the prefixes its save result carries.</summary>
+    Friend NotInheritable Class Str
+        Public Const EndAboveStart As String = "End amount must be more than the start amount."
+        Public Const JobBrok_Invalid As String = "Jobbing brokerage must be a number of zero or more."
+        Public Const DeliveryBrok_Invalid As String = "Delivery brokerage must be a number of zero or more."
+        Public Const DeliveryShare_Invalid As String = "Delivery share must be a number of zero or more."
+        Public Const JobShare_Invalid As String = "Jobbing share must be a number of zero or more."
+        Public Const FirmNo_Empty As String = "Firm No cannot be empty"
+        Public Const BrokCode_Empty As String = "Brokerage Code cannot be empty"
+        Public Const BrokName_Empty As String = "Brokerage Name cannot be empty"
+        Public Const SubscInterval_Empty As String = "Subscription Interval cannot be empty"
+        Public Const TurnSchType_Empty As String = "Turnover Scheme Type cannot be empty"
+        Public Const TurnInterval_Empty As String = "Turnover Interval cannot be empty"
+        Public Const SuccessPrefix As String = "99"
+        Public Const WarningTag As String = "Warning"
+    End Class
+    ''' <summary>The names of the turnover brokerage record's fields in the list its save sends.</summary>
+    Friend NotInheritable Class Par
+        Public Const Firms As String = "Firms="
+        Public Const TerminalId As String = "TerminalId="
+        Public Const Cucat As String = "Mode="
+        Public Const BrokCode As String = "BrokCode="
+        Public Const BrokName As String = "BrokName="
+        Public Const MinBrok As String = "MinBrok="
+        Public Const BrokDefault As String = "IsDefault="
+        Public Const FreeIntraDay As String = "FreeIntraDay="
+        Public Const FreeDelivery As String = "FreeDelivery="
+        Public Const SubscCharge As String = "SubscCharge="
+        Public Const SubscInterval As String = "SubscInterval="
+        Public Const TurnSchType As String = "TurnSchType="
+        Public Const TurnInterval As String = "TurnInterval="
+        Public Const SlabDetail As String = "Slabs="
+        Public Const LogCucat As String = "LogMode="
+        Public Const ConfirmedUser As String = "User="
+        Public Const CrossBrokApply As String = "CrossBrokApply="
+    End Class
     Friend Class clsJobBrokMaster
     End Class
     Friend Class clsObjectDisplay
@@ -349,9 +400,83 @@ Class Validator
 End Class
 Class clsLdTerminal
 End Class
+''' <summary>The slab checks of the turnover brokerage screen under its names: JobBrokGridValidation's.</summary>
 Class GridValidator
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Function ValidateColumn(pbAllRows As Boolean, pcColEnd As String, pbFocusCol As Boolean) As Boolean
+        Return ValidateEndRs_Min(pbAllRows, pcColEnd, pbFocusCol)
+    End Function
+    Public Function CompareColumns(pcMessage As String, pcColStart As String, pcColEnd As String, pbAllRows As Boolean) As Boolean
+        Return ValidateStartAndEnd(pcMessage, pcColStart, pcColEnd, pbAllRows)
+    End Function
+    Public Function ValidateColumnValue(pbAllRows As Boolean, pcColName As String, pcMessage As String, pbFocusCol As Boolean) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcMessage, pbFocusCol)
+    End Function
+    Public Function ValidateColumnLimit(pbAllRows As Boolean, pnMax As Double, pcColEnd As String) As Boolean
+        Return ValidateEndRs_Max_OnSave(pbAllRows, pnMax, pcColEnd)
+    End Function
 End Class
+
+''' <summary>The turnover slab grid's add-row checks and the focused slab a new row follows.</summary>
+Class CommonGridOperation
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Sub SearchCtrlInvoking()
+        CommonGridView_Operation()
+    End Sub
+    Public Function ValidateBeforeAddOperation(pbAllRows As Boolean, pcA As String, pcB As String, pcC As String, pcColEnd As String, pnMax As Double) As Boolean
+        Return ValidateEndRs(False, pcColEnd, pnMax)
+    End Function
+    Public Function GetParameterStruct(poGridView As GridView, pcColEnd As String) As ValidateParameters
+        Return FindMaxValueRow(poGridView, pcColEnd)
+    End Function
+End Class
+
+''' <summary>The turnover screen's access check of a grid cell and the move to the next cell.</summary>
 Class clsFirmDetsBL
+    Private ReadOnly moGridView As GridView
+    Public Sub New(poForm As Form, poGridView As GridView)
+        moGridView = poGridView
+    End Sub
+    Public ReadOnly Property ActiveGridView As GridView
+        Get
+            Return moGridView
+        End Get
+    End Property
+    Public ReadOnly Property FocusedRowArgs As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs
+        Get
+            Return New DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs(Nothing, moGridView.FocusedRowHandle, moGridView.FocusedColumn, Nothing)
+        End Get
+    End Property
+    ''' <summary>Every user of this program may edit each cell of the slab grid.</summary>
+    Public Function ValidateAccess(pbState As Boolean, pcControl As String, pcRight As String, pbShow As Boolean) As Boolean
+        Return True
+    End Function
+    Public Sub ShowAccessDeniedMessage(pcTabPage As String, pnRowHandle As Integer, poColumn As DevExpress.XtraGrid.Columns.GridColumn, pbState As Boolean)
+        XtraMessageBox.Show("No access to " & pcTabPage)
+    End Sub
+    Public Sub gfsubGotoNext(e As KeyEventArgs)
+        If e.KeyCode <> Keys.Enter OrElse moGridView.FocusedColumn Is Nothing Then Return
+        Dim lnNext As Integer = moGridView.FocusedColumn.VisibleIndex + 1
+        Dim loNext = moGridView.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().FirstOrDefault(Function(c) c.VisibleIndex = lnNext)
+        If loNext IsNot Nothing Then moGridView.FocusedColumn = loNext
+    End Sub
+End Class
+
+''' <summary>
+''' The data manager the turnover brokerage screen saves its slabs through (InitiateCommand with a
+''' procedure of another program, SP_SET_CM_TURNOVERSLAB_TEMP): no part of this program, so each call
+''' answers that it is not served.
+''' </summary>
+Class TurnoverDataManager
+    Public Function InitiateCommand(pcCommand As String, parParams As ArrayList, pcUser As String, pcPrefix As String, pcDatabase As String, pnMode As Long) As String
+        Return "98Error: " & pcCommand.Split("("c)(0).Replace("CALL ", "") & " is not part of this program"
+    End Function
 End Class
 Class OperationRoleController
 End Class

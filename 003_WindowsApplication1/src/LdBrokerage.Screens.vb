@@ -515,3 +515,186 @@ Partial Public Class frmDisplayJobBrok
         Return SchFunction_1(pcResult)
     End Function
 End Class
+
+Partial Public Class frmDisplayTurnover
+    Private mGridValidatorInit As Boolean
+    Private gloCommonGridOpeartion As CommonGridOperation
+    Private ReadOnly Property gloDataFacadeCrvr As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property gcCompanyCode As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property cmode As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property gcFinYear As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property LdDisqueries As TORVEDOR.clsLdmasterdetails
+        Get
+            Return clsldMasterNormal
+        End Get
+    End Property
+    Private Property loOperationHelper As LanbeDexTurnover_Helper
+        Get
+            Return _helper
+        End Get
+        Set(value As LanbeDexTurnover_Helper)
+            _helper = value
+        End Set
+    End Property
+    ''' <summary>The user's info row; its role (index 16) names a margin or rate-based scheme.</summary>
+    Private ReadOnly Property gsm_IN_DTL As String()
+        Get
+            Return gUserInfo
+        End Get
+    End Property
+    Private gsExch As String = "0"
+    Private goConnection As String = "0"
+    Private gbMemberAdminRepaired As Boolean = False
+    Private gbFindRecord As Boolean = True
+    Private mLogCucat As String = String.Empty
+    Private BrokDefaultValue As String
+    Private Const gc_strCodeNonPoolCoding As String = "Y"
+    Private Const gc_FIRMCODE_STR As String = "Firm: select the firms of this brokerage."
+    Private Const gc_DOM As String = "I"
+    Private Const gc_AOM As String = "U"
+    Private Const gc_DOM_CODE As String = "I"
+    Private Const gc_NO_STR As String = "0"
+    Private Const chSemi As String = ";"
+    Private Const chPipe As String = "|"
+    Private Const SPACE1 As Char = " "c
+    Private Const CC_FromValue As String = "Start"
+    Private ReadOnly oDmgr As New TurnoverDataManager
+    ''' <summary>The find and browse list brokers by firm; their result's fields are separated by ",".</summary>
+    Private pcBrowTitle As String = "BROKER"
+    Private pcDatabaseName As String = "0"
+    Private Const pcTagSplit As String = ","
+    Private Const pcTagSplit_O As String = ":"
+    Private Const ROLENAME As String = "TURNBROKADD"
+    Private Const ROLEDESC As String = "TURNBROKEDIT"
+    Private Const OPERATION As String = "TURNBROKDEL"
+    Private NotInheritable Class pcLoginMania
+        Public Shared ReadOnly Property ConnectionString As TORVEDOR.clsconnection
+            Get
+                Return LdSession
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>The logged-in user, database and messages of the turnover save.</summary>
+    Private NotInheritable Class Terminal
+        Public Const PARA_PREFIX As String = "i"
+        Public Shared ReadOnly Property ID As String
+            Get
+                Return gcUserId
+            End Get
+        End Property
+        Public Shared ReadOnly Property CONFIRMED_USER As String
+            Get
+                Return gcUserId
+            End Get
+        End Property
+        Public Shared ReadOnly Property DB_LIST As String()
+            Get
+                Return gcDataString
+            End Get
+        End Property
+        Public Shared Function ShowMessage(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+            Return LdBrokerageMembers.ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+        End Function
+    End Class
+    Private NotInheritable Class pcCommonRoutine
+        Public Shared Function DRAVOLIOShowMessage(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+            Return LdBrokerageMembers.ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+        End Function
+    End Class
+    Private NotInheritable Class FormHelper
+        Public Shared Sub Register(Of TInfo)(poForm As FrmCore)
+            SetDefaultValueAtLoad(Of TInfo)(poForm)
+        End Sub
+    End Class
+
+    ''' <summary>Builds the screen after its designer: the query builders, the slab checks, the firm list and the first record.</summary>
+    Private Sub SetFormDefaults()
+        _ldmaster = clsldMasterNormal
+        oFirm = clsldMasterNormal
+        objLdm = clsldMasterNormal
+        mGridValidator = New GridValidator(Me, grVwTurnbrokslab)
+        oFirmBL = New clsFirmDetsBL(Me, grVwTurnbrokslab)
+        InitializeComponents()
+        SetAccessRights()
+    End Sub
+
+    Private Sub InitializeMasterGrid()
+        DisplayGrid()
+    End Sub
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Overloads Function GetDataTable(pcSql As String, pcConnection As String) As DataTable
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection)
+    End Function
+
+    Private Function RetrieveDataSet(pcSql As String, pcConnection As String) As DataView
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection).DefaultView
+    End Function
+
+    Private Sub ParentExceptionFunction(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Sub ShowException(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Sub SetGridDefaults(poGridView As GridView)
+        SetGridFeatures_Base(poGridView)
+    End Sub
+
+    Private Sub LoadBrokSlab(pcBrokCode As String, pcFirms As String)
+        DisplayGrid(pcBrokCode, pcFirms)
+    End Sub
+
+    Private Sub grVwTurnbrokslabKeyDown(e As KeyEventArgs)
+        GridAfterSpaceBarControl(e)
+    End Sub
+
+    Private Sub grVwTurnbrokFocusedColumnChanged(e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs)
+        frmDisplayTurnover_grVwTurnbrokslabFocusedColumnChanged(e)
+    End Sub
+
+    ''' <summary>Add (True) or modify: the code is editable only on add.</summary>
+    Private Sub VisibleMenu(pbAdd As Boolean, pbEnable As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean)
+        mCucat = If(pbAdd, gc_DOM, gc_AOM)
+        ctxtBrokCode.Enabled = pbAdd
+        If pbAdd Then ctxtBrokCode.Text = String.Empty
+    End Sub
+
+    Private Sub chkCboEditFirmNo_SelectedIndexChanged(sender As Object, e As EventArgs)
+        DisplayGrid()
+    End Sub
+
+    Private Function CommonAfterSave() As Boolean
+        Return CheckValidations()
+    End Function
+
+    Private Function SaveDetail(ByRef pcResult As String) As Boolean
+        Return GetInsCommand(pcResult)
+    End Function
+
+    Private Function CheckGridDetails(pbAllRows As Boolean) As Boolean
+        Return grVwTurnbrokslab.RowCount > 0
+    End Function
+End Class

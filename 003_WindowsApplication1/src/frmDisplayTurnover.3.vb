@@ -60,7 +60,7 @@ Partial Public Class frmDisplayTurnover
 
         'Clear any special control state here. E.g. setting status bar message.
         'This is for special controls and settings in this form only. 
-        If objCcmKeyEventArgs.CancelKeyPressed = True Then
+        If objCcmKeyEventArgs.mbClearYes = True Then
 
             gloCommonGridOpeartion.SearchCtrlInvoking()
 

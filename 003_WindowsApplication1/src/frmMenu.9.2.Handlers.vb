@@ -166,15 +166,6 @@ Partial Public Class frmMenu
         mnuInOutMaster.Enabled = False
     End Sub
 
-    Private Sub mnuTurnoverBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTurnoverBrok.ItemClick
-        MainformDisplay()
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayTurnover.MdiParent = Me
-        frmDisplayTurnover.Show()
-        mnuTurnoverBrok.Enabled = False
-    End Sub
-
     Private Sub mnulddefaultfamilysetting_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddefaultfamilysetting.ItemClick
         MainformDisplay()
         frmLdFamilysetting.MdiParent = Me

@@ -217,4 +217,13 @@ Partial Public Class frmMenu
         mnuJobBrok.Enabled = False
     End Sub
 
+    Private Sub mnuTurnoverBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTurnoverBrok.ItemClick
+        MainformDisplay()
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayTurnover.MdiParent = Me
+        frmDisplayTurnover.Show()
+        mnuTurnoverBrok.Enabled = False
+    End Sub
+
 End Class

@@ -127,12 +127,6 @@ Partial Public Class frmMenu
         mnucvlkradetails.Enabled = False
     End Sub
 
-    Private Sub mnuBrokSchemeMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokSchemeMaster.ItemClick
-        frmBrokschemeMaster.MdiParent = Me
-        frmBrokschemeMaster.Show()
-        mnuBrokSchemeMaster.Enabled = False
-    End Sub
-
     Private Sub mnuJVfileExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJVfileExport.ItemClick
         Dim pnAction As String = "JVFileExport"
         Dim pnReason As String = ""

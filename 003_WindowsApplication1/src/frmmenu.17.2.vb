@@ -25,4 +25,10 @@ Partial Public Class frmMenu
         mnuPortfolioMaster.Enabled = False
     End Sub
 
+    Private Sub mnuBrokSchemeMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokSchemeMaster.ItemClick
+        frmBrokschemeMaster.MdiParent = Me
+        frmBrokschemeMaster.Show()
+        mnuBrokSchemeMaster.Enabled = False
+    End Sub
+
 End Class

@@ -319,6 +319,11 @@ Namespace DevExpress.XtraEditors.Controls
             MyBase.ClearItems()
             If _lock = 0 Then RaiseEvent CollectionChanged(Me, EventArgs.Empty)
         End Sub
+        ''' <summary>Adds the item and gives its index.</summary>
+        Public Shadows Function Add(item As Object) As Integer
+            MyBase.Add(item)
+            Return Count - 1
+        End Function
     End Class
 
     Public Class ImageComboBoxItem

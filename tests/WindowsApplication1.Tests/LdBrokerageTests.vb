@@ -30,6 +30,8 @@ Public Class LdBrokerageTests
     <InlineData("mnuExtraChargeMast", "frmLanbeDexExtracharge")>
     <InlineData("mnuDelBrok", "frmDisplayDelbrok")>
     <InlineData("mnuJobBrok", "frmDisplayJobBrok")>
+    <InlineData("mnuTurnoverBrok", "frmDisplayTurnover")>
+    <InlineData("mnuBrokSchemeMaster", "frmBrokschemeMaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
@@ -39,7 +41,7 @@ Public Class LdBrokerageTests
                                  menu.Show()
                                  opened = OpenFromMenu(menu, item)
                                  wasShown = opened.Visible
-                                 opened.Close()
+                                 opened.Dispose()
                                  menu.Hide()
                              End Sub)
         Assert.Equal(screen, opened.GetType().Name)
