@@ -231,6 +231,33 @@ Partial Public Class frmMenu
         mnuConScripBrok.Enabled = False
     End Sub
 
+    Private Sub mnuDelBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDelBrok.ItemClick
+        MainformDisplay()
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayDelbrok.MdiParent = Me
+        frmDisplayDelbrok.Show()
+        mnuDelBrok.Enabled = False
+    End Sub
+
+    Private Sub mnuJobBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJobBrok.ItemClick
+        MainformDisplay()
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayJobBrok.MdiParent = Me
+        frmDisplayJobBrok.Show()
+        mnuJobBrok.Enabled = False
+    End Sub
+
+    Private Sub mnuTurnoverBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTurnoverBrok.ItemClick
+        MainformDisplay()
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayTurnover.MdiParent = Me
+        frmDisplayTurnover.Show()
+        mnuTurnoverBrok.Enabled = False
+    End Sub
+
     Private Sub mnujrgJVTransfer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnujrgJVTransfer.ItemClick
 
         ' These screens use the shared default form instance. The menu item is disabled after

@@ -25,6 +25,12 @@ Partial Public Class frmMenu
         mnuPortfolioMaster.Enabled = False
     End Sub
 
+    Private Sub mnuBrokSchemeMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokSchemeMaster.ItemClick
+        frmBrokschemeMaster.MdiParent = Me
+        frmBrokschemeMaster.Show()
+        mnuBrokSchemeMaster.Enabled = False
+    End Sub
+
 
     Private Sub mnuMyExcel_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuMyExcel.ItemClick
         ' The spreadsheet form is created fresh on every click instead of using a default
