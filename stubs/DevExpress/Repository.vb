@@ -520,8 +520,27 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Items As New CheckedListBoxItemCollection
         Public Property SeparatorChar As Char = ","c
         Public Property SelectAllItemVisible As Boolean = True
-        Public Property DisplayMember As String = ""
-        Public Property ValueMember As String = ""
+        ''' <summary>Naming the columns after the data source fills the items from them again.</summary>
+        Public Property DisplayMember As String
+            Get
+                Return _displayMember
+            End Get
+            Set(value As String)
+                _displayMember = value
+                If _dataSource IsNot Nothing Then DataSource = _dataSource
+            End Set
+        End Property
+        Private _displayMember As String = ""
+        Public Property ValueMember As String
+            Get
+                Return _valueMember
+            End Get
+            Set(value As String)
+                _valueMember = value
+                If _dataSource IsNot Nothing Then DataSource = _dataSource
+            End Set
+        End Property
+        Private _valueMember As String = ""
         Public Property DropDownRows As Integer = 7
         Public Property IncrementalSearch As Boolean
         Public Property ShowButtons As Boolean = True

@@ -1,6 +1,6 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
-' project's SQL needs: ":name" binds, sequence.NEXTVAL/CURRVAL, SYSDATE, ROWNUM, database links
+' project's SQL needs: ":name" binds, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
 ' (table@link names a table of this database) and the names of packaged procedures. String
 ' literals, quoted names and comments are left as they are.
 Imports System.Text
@@ -11,7 +11,7 @@ Namespace Oracle.ManagedDataAccess.Client
         Private ReadOnly Masked As New Regex(ChrW(1) & "(\d+)" & ChrW(2))
         Private ReadOnly Bind As New Regex("(?<![:\w]):([A-Za-z_][\w$#]*|\d+)")
         Private ReadOnly Rewrites As (Pattern As Regex, Replacement As String)() = {
-            (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.NEXTVAL\b", RegexOptions.IgnoreCase), "nextval('$1')"),
+            (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.NEXTVAL\b(?:@[A-Za-z_][\w$#]*)?", RegexOptions.IgnoreCase), "nextval('$1')"),
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.CURRVAL\b", RegexOptions.IgnoreCase), "currval('$1')"),
             (New Regex("(?<![\w.])SYSDATE\b(?!\s*\()", RegexOptions.IgnoreCase), "oracle.sysdate()"),
             (New Regex("(?<![\w.])ROWNUM\s*>\s*0\b", RegexOptions.IgnoreCase), "1 = 1"),

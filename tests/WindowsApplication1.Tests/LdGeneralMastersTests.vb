@@ -39,8 +39,8 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuldbankmaster", "frmLDBankMaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
         Try
-            Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
             Dim shown = LoginTests.Answering(Sub()
                                                  button.PerformClick()
                                                  Application.DoEvents()
@@ -49,9 +49,115 @@ Public Class LdGeneralMastersTests
             Assert.True(opened.Count = 1, String.Join(" | ", shown))
             Assert.True(opened(0).Visible)
         Finally
+            ' Disposed here, the screens don't give their menu item back as their Exit does.
             For Each f In menu.MdiChildren
                 f.Dispose()
             Next
+            button.Enabled = True
+        End Try
+    End Sub
+
+    ''' <summary>Runs the action and answers each message box it shows with the button named reply (OK where it has
+    ''' none), as the user does; gives each box's caption and text.</summary>
+    Private Shared Function Replying(reply As String, action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   Dim text = f.GetType().GetField("msgbox_text", Any)?.GetValue(f)
+                                   shown.Add(f.Text & ": " & CStr(text))
+                                   Dim buttons = f.Controls.OfType(Of Button)().ToList()
+                                   Dim pick = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = reply), buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK"))
+                                   If pick IsNot Nothing Then pick.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    Private Shared Function Field(form As Form, name As String) As Object
+        Return form.GetType().GetProperty(name, Any).GetValue(form)
+    End Function
+
+    ''' <summary>Clicks the screen's toolbar button by its caption, as LD_ToolBar names it.</summary>
+    Private Shared Function Click(form As Form, button As String, reply As String) As List(Of String)
+        Dim bar As DevExpress.XtraBars.BarManager = Field(form, "LDBarManager")
+        Dim item = bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = button)
+        Return Replying(reply, Sub()
+                                   item.PerformClick()
+                                   Application.DoEvents()
+                               End Sub)
+    End Function
+
+    Private Shared Sub Navigate(form As Form, button As String)
+        Dim navigator As Control = Field(form, "dnFillDisplay")
+        Dim buttons = navigator.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of Button)())
+        Dim m = Replying("OK", Sub() GetType(Button).GetMethod("OnClick", Any).Invoke(buttons.First(Function(b) b.Text = button), {EventArgs.Empty}))
+        Assert.Empty(m)
+    End Sub
+
+    Private Shared Function Rows(grid As Object) As DataTable
+        Return CType(grid.DataSource, DataTable)
+    End Function
+
+    <Fact>
+    Public Sub DepositoryMasterAddsFindsChangesAndDeletesAParticipant()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldDepositoryMast", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLDDepositoryMaster")
+
+            ' Add for both firms; an empty name first gets the screen's own message.
+            Click(screen, "Add", "OK")
+            Field(screen, "CmbFirmName").EditValue = "1, 2"
+            Field(screen, "cTxtDpCode").Text = "IN300999"
+            Field(screen, "cTxtPinCode").Text = "400001"
+            Field(screen, "cTxtAddress1").Text = "1 Dalal Street"
+            Assert.Contains("ZENSATRO -Depository Master: Dp Name Cannot be left Blank.", Click(screen, "Save", "Yes"))
+            Field(screen, "cCtxtDpName").Text = "Central Depository Participant"
+            Dim saved = Click(screen, "Save", "Yes")
+            Assert.Contains("ZENSATRO -Depository Master: Record Saved Successfully", saved)
+            Dim grid = Rows(Field(screen, "grConDepository"))
+            Assert.Equal(2, grid.Select("[DP Code] = 'IN300999'").Length)
+            Assert.Equal("Central Depository Participant", Field(screen, "cCtxtDpName").Text)
+
+            ' The same code again for a firm that has it: the procedure refuses it.
+            Click(screen, "Add", "OK")
+            Field(screen, "CmbFirmName").EditValue = "1"
+            Field(screen, "cTxtDpCode").Text = "IN300999"
+            Field(screen, "cCtxtDpName").Text = "Again"
+            Field(screen, "cTxtPinCode").Text = "400001"
+            Assert.Contains("ZENSATRO -Depository Master: DP Code IN300999 already exists for the firm.", Click(screen, "Save", "Yes"))
+            ' Escape leaves the add, as the user does.
+            Replying("Yes", Sub() screen.GetType().GetMethod("frmLDDepositoryMaster_KeyDown", Any).Invoke(screen, {screen, New KeyEventArgs(Keys.Escape)}))
+
+            ' Find it again with the navigator's first button (it shows the participant and ticks its firms), then change it.
+            Navigate(screen, "|<")
+            Assert.Equal("IN300999", Field(screen, "cTxtDpCode").Text)
+            Click(screen, "Edit", "OK")
+            Field(screen, "cCtxtDpName").Text = "Renamed Participant"
+            Assert.Contains("ZENSATRO -Depository Master: Record Updated Successfully", Click(screen, "Save", "Yes"))
+            grid = Rows(Field(screen, "grConDepository"))
+            Assert.Equal(2, grid.Select("[DP Code] = 'IN300999' AND [Depository Name] = 'Renamed Participant'").Length)
+
+            ' Delete it from the firm shown.
+            Navigate(screen, "|<")
+            Assert.Contains("ZENSATRO -Depository Master:  Record Deleted Successfully", Click(screen, "Delete", "Yes"))
+            Assert.Single(Rows(Field(screen, "grConDepository")).Select("[DP Code] = 'IN300999'"))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
         End Try
     End Sub
 End Class

@@ -1,0 +1,76 @@
+-- Data of the L&D general masters (group B-LD-general-masters) whose SQL is plain: the depository, trading member
+-- and courier/introducer/analyst masters. Their SQL names some tables as ldbo.table@cmldlink (the link is this
+-- database, OracleSql drops it): ldbo is a schema here. Each procedure takes the screen's arguments in the screen's
+-- order, the result text first (OUT: "99 " and a message when done, "98 " and the reason otherwise; the screens show it from the second or the third character on).
+
+CREATE SCHEMA IF NOT EXISTS ldbo;
+GRANT USAGE ON SCHEMA ldbo TO dba;
+ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo GRANT ALL ON TABLES TO dba;
+ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo GRANT ALL ON SEQUENCES TO dba;
+
+-- The firms, as the screens name them over the link (the table of db/116).
+CREATE VIEW ldbo.tblfirmcreation AS SELECT * FROM zensatro.tblfirmcreation;
+GRANT ALL ON ldbo.tblfirmcreation TO dba;
+INSERT INTO zensatro.tblfirmcreation (cuserfirmcode, cfirmname) VALUES ('2', 'CCM COMMODITIES LTD');
+
+-- State and city look-ups of the address fields.
+CREATE TABLE zensatro.tblstatelookup (cstate varchar(30));
+CREATE TABLE zensatro.tblcitylookup (ccity varchar(30));
+INSERT INTO zensatro.tblstatelookup VALUES ('MAHARASHTRA'), ('KARNATAKA');
+INSERT INTO zensatro.tblcitylookup VALUES ('MUMBAI'), ('BANGALORE');
+
+-- Depository master: one row per firm of a depository participant; the firms of one participant share its internal
+-- code, which the screen takes from the sequence just before it saves.
+CREATE SEQUENCE ldbo.sq_nsdlcdsldpuniquenumber;
+CREATE TABLE ldbo.tbldepositorymaster (
+  cfirmnumber varchar(10), cinternalcode varchar(20), cfinancialyear varchar(10), cdpcode varchar(16), cdepositoryname varchar(100),
+  cdepository varchar(10), ccontactperson1 varchar(60), ccontactperson2 varchar(60), caddress1 varchar(100), caddress2 varchar(100),
+  caddress3 varchar(100), ccity varchar(30), cstate varchar(30), npincode numeric(6), cofficetelephone1 varchar(20),
+  cofficetelephone2 varchar(20), cofficetelephone3 varchar(20), cfax varchar(20), cmobile varchar(20), cpager varchar(20),
+  PRIMARY KEY (cinternalcode, cfirmnumber));
+GRANT ALL ON ldbo.tbldepositorymaster TO dba;
+GRANT ALL ON ldbo.sq_nsdlcdsldpuniquenumber TO dba;
+
+-- Add ("I": a row for each firm of the comma-ended list, under the internal code the screen drew last), change ("U")
+-- or delete ("D") the participant's rows of the listed firms.
+CREATE PROCEDURE zensatro.sp_lddepositorymaster(OUT oresult varchar, IN icuseraction varchar, IN icfirmnumber varchar,
+  IN icfinancialyear varchar, IN icinternalcode varchar, IN icdepositoryname varchar, IN icdpcode varchar,
+  IN iccontactperson1 varchar, IN iccontactperson2 varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar,
+  IN iccity varchar, IN icstate varchar, IN inpincode numeric, IN icofficetelephone1 varchar, IN icofficetelephone2 varchar,
+  IN icofficetelephone3 varchar, IN icfax varchar, IN icmobile varchar, IN icpager varchar, IN icdepository varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms varchar[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), ','), '');
+  code varchar := nullif(trim(coalesce(icinternalcode, '')), '');
+  n integer;
+BEGIN
+  IF cardinality(firms) = 0 THEN oresult := '98 Select a firm.'; RETURN; END IF;
+  IF icuseraction = 'I' THEN
+    IF EXISTS (SELECT 1 FROM ldbo.tbldepositorymaster WHERE cdpcode = icdpcode AND cfirmnumber = ANY (firms)) THEN
+      oresult := '98 DP Code ' || icdpcode || ' already exists for the firm.'; RETURN;
+    END IF;
+    IF code IS NULL THEN code := currval('ldbo.sq_nsdlcdsldpuniquenumber')::varchar; END IF;
+    INSERT INTO ldbo.tbldepositorymaster
+      SELECT f, code, icfinancialyear, icdpcode, icdepositoryname, icdepository, iccontactperson1, iccontactperson2, icaddress1,
+             icaddress2, icaddress3, iccity, icstate, inpincode, icofficetelephone1, icofficetelephone2, icofficetelephone3, icfax,
+             icmobile, icpager
+      FROM unnest(firms) f;
+    oresult := '99 Record Saved Successfully';
+  ELSIF icuseraction = 'U' THEN
+    UPDATE ldbo.tbldepositorymaster SET cdepositoryname = icdepositoryname, ccontactperson1 = iccontactperson1,
+      ccontactperson2 = iccontactperson2, caddress1 = icaddress1, caddress2 = icaddress2, caddress3 = icaddress3, ccity = iccity,
+      cstate = icstate, npincode = inpincode, cofficetelephone1 = icofficetelephone1, cofficetelephone2 = icofficetelephone2,
+      cofficetelephone3 = icofficetelephone3, cfax = icfax, cmobile = icmobile, cpager = icpager
+    WHERE cinternalcode = code AND cfirmnumber = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    IF n = 0 THEN oresult := '98 No such record for the selected firms.'; RETURN; END IF;
+    oresult := '99 Record Updated Successfully';
+  ELSIF icuseraction = 'D' THEN
+    DELETE FROM ldbo.tbldepositorymaster WHERE cinternalcode = code AND cfirmnumber = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    IF n = 0 THEN oresult := '98 No such record for the selected firms.'; RETURN; END IF;
+    oresult := '99 Record Deleted Successfully';
+  ELSE
+    oresult := '98 Unknown action ' || coalesce(icuseraction, '');
+  END IF;
+END $$;
