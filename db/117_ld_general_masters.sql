@@ -74,3 +74,50 @@ BEGIN
     oresult := '98 Unknown action ' || coalesce(icuseraction, '');
   END IF;
 END $$;
+
+-- Trading member master: the trading member's client code of each firm, the exchange it trades on, and the firm's
+-- client (ldfibs, the L&D client accounts) that stands for it; allexch lists the exchanges of each firm.
+CREATE TABLE IF NOT EXISTS zensatro.ldfibs (firmnumber varchar(10), oowncode varchar(20), fibsacct varchar(100));
+INSERT INTO zensatro.ldfibs (firmnumber, oowncode, fibsacct) VALUES
+  ('1', 'C001', 'ANIL KUMAR'), ('1', 'C002', 'BINA SHAH'), ('2', 'C001', 'ANIL KUMAR'), ('2', 'C002', 'BINA SHAH');
+CREATE TABLE ldbo.allexch (firmnumber varchar(10), code varchar(10));
+INSERT INTO ldbo.allexch VALUES ('1', 'NSE'), ('1', 'BSE'), ('2', 'NSE');
+GRANT ALL ON ldbo.allexch TO dba;
+CREATE TABLE ldbo.tbltradingmembermaster (
+  cfirmnumber varchar(10), cfinancialyear numeric(4), cexchcode varchar(10), ctmcode varchar(20), ctmclicode varchar(20),
+  cclientcode varchar(20), PRIMARY KEY (cfirmnumber, ctmclicode));
+GRANT ALL ON ldbo.tbltradingmembermaster TO dba;
+INSERT INTO ldbo.tbltradingmembermaster VALUES ('1', 2026, 'NSE', 'TM00', 'TMC00', 'C001');
+
+-- Add ("I": a row for each firm of the comma-ended list), change ("U": the client that stands for it) or delete
+-- ("D") a trading member's client code in the listed firms.
+CREATE PROCEDURE zensatro.sp_ldtradingmemberdetails(OUT oresult varchar, IN icfirmnumber varchar, IN icuact varchar,
+  IN infinancialyear numeric, IN icexchcode varchar, IN ictmcode varchar, IN ictmclicode varchar, IN icclientcode varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms varchar[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), ','), '');
+  n integer;
+BEGIN
+  IF cardinality(firms) = 0 THEN oresult := '98 Select a firm.'; RETURN; END IF;
+  IF icuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM ldbo.tbltradingmembermaster WHERE ctmclicode = ictmclicode AND cfirmnumber = ANY (firms)) THEN
+      oresult := '98 TM Client Code ' || ictmclicode || ' already exists for the firm.'; RETURN;
+    END IF;
+    INSERT INTO ldbo.tbltradingmembermaster
+      SELECT f, infinancialyear, icexchcode, ictmcode, ictmclicode, coalesce(icclientcode, '') FROM unnest(firms) f;
+    oresult := '99 Record Saved Successfully';
+  ELSIF icuact = 'U' THEN
+    UPDATE ldbo.tbltradingmembermaster SET cclientcode = coalesce(icclientcode, '')
+    WHERE ctmclicode = ictmclicode AND cfirmnumber = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    IF n = 0 THEN oresult := '98 No such record for the selected firms.'; RETURN; END IF;
+    oresult := '99 Record Updated Successfully';
+  ELSIF icuact = 'D' THEN
+    DELETE FROM ldbo.tbltradingmembermaster WHERE ctmclicode = ictmclicode AND cfirmnumber = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    IF n = 0 THEN oresult := '98 No such record for the selected firms.'; RETURN; END IF;
+    oresult := '99 Record Deleted Successfully';
+  ELSE
+    oresult := '98 Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;

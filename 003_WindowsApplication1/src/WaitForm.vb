@@ -47,4 +47,17 @@ Public Class WaitForm
             End If
         End Set
     End Property
+
+    ''' <summary>
+    ''' The screens' other form of Instance(caption, owner) = True/False: WaitForm.Instance.Visible(caption, owner) = True
+    ''' shows the window with the caption, = False closes it; read, whether it shows.
+    ''' </summary>
+    Public Overloads Property Visible(ByVal pCaption As Object, Optional ByVal pOwner As Form = Nothing) As Boolean
+        Get
+            Return MyBase.Visible
+        End Get
+        Set(ByVal value As Boolean)
+            Instance(pCaption, pOwner) = value
+        End Set
+    End Property
 End Class

@@ -160,4 +160,50 @@ Public Class LdGeneralMastersTests
             item.Enabled = True
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TradingMemberMasterAddsFindsChangesAndDeletesAClientCode()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuTradingMemberDetails", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmLdTradingMemberMaster")
+            ' It opens on the seeded trading member.
+            Assert.Equal("TMC00", Field(screen, "cTxtTMClientCode").Text)
+
+            Click(screen, "Add", "OK")
+            Field(screen, "ChkCmbFirm").EditValue = "1"
+            Field(screen, "leexchange").EditValue = "NSE"
+            Field(screen, "cTxtTradingMember").Text = "TM01"
+            Field(screen, "cTxtTMClientCode").Text = "TMC01"
+            Field(screen, "cTxtReplaceClientCode").Text = "C002"
+            Assert.Contains("ZENSATRO -Trading Member Master:  Record Saved Successfully", Click(screen, "Save", "Yes"))
+
+            ' Find it again in the screen's grid: focusing its row shows it and ticks its firm.
+            Dim grid = Rows(Field(screen, "grConTradingMember"))
+            Dim row = grid.Rows.IndexOf(grid.Select("CTMClientCode = 'TMC01'").Single())
+            Replying("OK", Sub() Field(screen, "grVwTradingMember").FocusedRowHandle = row)
+            Assert.Equal("TM01", Field(screen, "cTxtTradingMember").Text)
+            Assert.Equal("BINA SHAH", Field(screen, "cTxtReplaceClientName").Text)
+
+            ' Change the client that stands for it; one the firm doesn't have is refused before the save.
+            Click(screen, "Edit", "OK")
+            Field(screen, "cTxtReplaceClientCode").Text = "C999"
+            Assert.Contains("ZENSATRO - Trading Member Master:  Replace Client Code Does not exist in Selected Firm", Click(screen, "Save", "Yes"))
+            Field(screen, "cTxtReplaceClientCode").Text = "C001"
+            Assert.Contains("ZENSATRO -Trading Member Master:  Record Updated Successfully", Click(screen, "Save", "Yes"))
+            Assert.Equal("C001", Rows(Field(screen, "grConTradingMember")).Select("CTMClientCode = 'TMC01'").Single()("ClientCode"))
+
+            Assert.Contains("ZENSATRO -Trading Member Master:  Record Deleted Successfully", Click(screen, "Delete", "Yes"))
+            Assert.Empty(Rows(Field(screen, "grConTradingMember")).Select("CTMClientCode = 'TMC01'"))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
 End Class
