@@ -14,10 +14,6 @@ GRANT ALL ON ldbo.tblfirmcreation TO dba;
 INSERT INTO zensatro.tblfirmcreation (cuserfirmcode, cfirmname) VALUES ('2', 'CCM COMMODITIES LTD');
 
 -- State and city look-ups of the address fields.
-CREATE TABLE zensatro.tblstatelookup (cstate varchar(30));
-CREATE TABLE zensatro.tblcitylookup (ccity varchar(30));
-INSERT INTO zensatro.tblstatelookup VALUES ('MAHARASHTRA'), ('KARNATAKA');
-INSERT INTO zensatro.tblcitylookup VALUES ('MUMBAI'), ('BANGALORE');
 
 -- Depository master: one row per firm of a depository participant; the firms of one participant share its internal
 -- code, which the screen takes from the sequence just before it saves.
@@ -77,7 +73,6 @@ END $$;
 
 -- Trading member master: the trading member's client code of each firm, the exchange it trades on, and the firm's
 -- client (ldfibs, the L&D client accounts) that stands for it; allexch lists the exchanges of each firm.
-CREATE TABLE IF NOT EXISTS zensatro.ldfibs (firmnumber varchar(10), oowncode varchar(20), fibsacct varchar(100));
 INSERT INTO zensatro.ldfibs (firmnumber, oowncode, fibsacct) VALUES
   ('1', 'C001', 'ANIL KUMAR'), ('1', 'C002', 'BINA SHAH'), ('2', 'C001', 'ANIL KUMAR'), ('2', 'C002', 'BINA SHAH');
 CREATE TABLE ldbo.allexch (firmnumber varchar(10), code varchar(10));

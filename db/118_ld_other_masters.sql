@@ -3,12 +3,7 @@
 -- list. The screens name these tables over the database link @CMLDLINK, which the Oracle stand-in drops.
 
 -- Exchanges (the exchange lookups) and the L&D account master: banks (fibstype "Bank ...") and terminals (ctermcode).
-CREATE TABLE IF NOT EXISTS zensatro.exchange (code varchar(10), cexchangename varchar(100));
-INSERT INTO zensatro.exchange VALUES ('NSE', 'NATIONAL STOCK EXCHANGE'), ('BSE', 'BOMBAY STOCK EXCHANGE'), ('MCX', 'MULTI COMMODITY EXCHANGE');
-CREATE TABLE IF NOT EXISTS zensatro.ldfibs (
-    firmnumber varchar(10), oowncode varchar(20), fibsacct varchar(100), fibstype varchar(30), ctermcode varchar(20), cbranchcode varchar(20)
-);
-INSERT INTO zensatro.ldfibs VALUES
+INSERT INTO zensatro.ldfibs (firmnumber, oowncode, fibsacct, fibstype, ctermcode, cbranchcode) VALUES
     ('1', 'HDFC01', 'HDFC BANK CURRENT ACCOUNT', 'Bank Account', NULL, 'HO'),
     ('1', 'T001', 'TERMINAL ONE', 'Client', 'T001', 'HO');
 
@@ -221,13 +216,8 @@ INSERT INTO zensatro.tblamlmaster VALUES ('1', 1, 2026, 100000, 1000000, 50000, 
 
 -- Opening Balance: the branches and the exchanges' segments its lookups list, the products its accounts carry and
 -- the opening balance of each account, exchange and branch.
-ALTER TABLE zensatro.exchange ADD COLUMN IF NOT EXISTS csegmentpermitted varchar(20);
-UPDATE zensatro.exchange SET csegmentpermitted = CASE code WHEN 'MCX' THEN 'COMMODITY' ELSE 'CASH' END;
 CREATE TABLE IF NOT EXISTS zensatro.branch (branchcode varchar(20), branchname varchar(100));
 INSERT INTO zensatro.branch VALUES ('HO', 'HEAD OFFICE');
-ALTER TABLE zensatro.ldfibs ADD COLUMN IF NOT EXISTS code varchar(20), ADD COLUMN IF NOT EXISTS family varchar(20),
-    ADD COLUMN IF NOT EXISTS groupcode varchar(20), ADD COLUMN IF NOT EXISTS subcode varchar(20);
-CREATE TABLE IF NOT EXISTS zensatro.tblproduct (cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100));
 CREATE TABLE IF NOT EXISTS zensatro.tblopenbal (
     cfirmnumber varchar(10), caccountcode varchar(20), cexchcode varchar(10), cbranch varchar(20), nproductcode numeric,
     nsubproductcode numeric, nopening numeric(18, 2), cdebitcredit varchar(10)

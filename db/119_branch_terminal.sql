@@ -89,10 +89,6 @@ INSERT INTO zensatro.tblctclserver VALUES ('1', '10.0.0.1');
 INSERT INTO zensatro.tblctclgroupmaster VALUES ('1', 'HOGROUP');
 
 -- Lookups the branch and terminal screens fill their city and state boxes from.
-CREATE TABLE zensatro.tblstatelookup (cstate varchar(50) PRIMARY KEY);
-CREATE TABLE zensatro.tblcitylookup (ccity varchar(50) PRIMARY KEY);
-INSERT INTO zensatro.tblstatelookup VALUES ('MAHARASHTRA'), ('KARNATAKA');
-INSERT INTO zensatro.tblcitylookup VALUES ('MUMBAI'), ('BANGALORE');
 
 -- The back office's terminals (FrmLdBackOfficeTerminal) and the exchanges each firm trades on.
 CREATE TABLE zensatro.termin (
@@ -120,10 +116,7 @@ CREATE TABLE zensatro.tblctclactivation (
   ctradingmemberrelation varchar(50), csuccessflag varchar(1));
 
 -- The back office's own tables, which the L&D screens name under its schema LDBO.
-CREATE SCHEMA ldbo;
-GRANT USAGE ON SCHEMA ldbo TO dba;
-ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo GRANT ALL ON TABLES TO dba;
-CREATE VIEW ldbo.tblfirmcreation AS SELECT * FROM zensatro.tblfirmcreation;
+CREATE OR REPLACE VIEW ldbo.tblfirmcreation AS SELECT * FROM zensatro.tblfirmcreation;
 CREATE VIEW ldbo.tblneatterminal AS SELECT * FROM zensatro.tblneatterminal;
 CREATE TABLE ldbo.branchho (
   firmnumber varchar(10), branchcode varchar(20), branchname varchar(100), defaultcode varchar(1),
@@ -226,8 +219,7 @@ END $$;
 
 -- Back office terminal master (FrmLdBackOfficeTerminal): a terminal's codes for each firm given (a list, each
 -- firm followed by a comma). The screen reads the message after "99~".
-CREATE TABLE IF NOT EXISTS zensatro.tblproduct (cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100));
-INSERT INTO zensatro.tblproduct SELECT '1', 1, 'EQUITY' WHERE NOT EXISTS (SELECT 1 FROM zensatro.tblproduct WHERE cfirmnumber = '1' AND nproductcode = 1);
+INSERT INTO zensatro.tblproduct (cfirmnumber, nproductcode, cproductdescription) SELECT '1', 1, 'EQUITY' WHERE NOT EXISTS (SELECT 1 FROM zensatro.tblproduct WHERE cfirmnumber = '1' AND nproductcode = 1);
 
 CREATE PROCEDURE zensatro.sp_ldterminalparameters(OUT oresult varchar, IN mcuact varchar, IN icfirmnumber varchar, IN icexchcode varchar,
   IN icterminalnumber varchar, IN icinternetterminal varchar, IN icincludeexclude varchar, IN icincexclcode varchar,
@@ -263,8 +255,7 @@ END $$;
 
 -- The back office's client accounts (own code and account name) and product list, which the back office
 -- terminal screen checks its client codes and products against.
-CREATE TABLE zensatro.ldfibs (firmnumber varchar(10), code varchar(20), oowncode varchar(20), fibsacct varchar(100));
-INSERT INTO zensatro.ldfibs VALUES ('1', 'Inhouse', 'C0001', 'JOBBING ACCOUNT'), ('1', 'Inhouse', 'D0001', 'DELIVERY ACCOUNT'),
+INSERT INTO zensatro.ldfibs (firmnumber, code, oowncode, fibsacct) VALUES ('1', 'Inhouse', 'C0001', 'JOBBING ACCOUNT'), ('1', 'Inhouse', 'D0001', 'DELIVERY ACCOUNT'),
                                    ('1', 'Inhouse', 'PRO01', 'PRO ACCOUNT');
 CREATE TABLE ldbo.tblproductinformation (cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100));
 INSERT INTO ldbo.tblproductinformation VALUES ('1', 1, 'EQUITY');

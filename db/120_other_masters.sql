@@ -236,8 +236,7 @@ END $$;
 -- Employee Master, with the L&D zones and branches it offers (ldbo.tblzonalmaster, ldbo.branchho over the link).
 CREATE TABLE IF NOT EXISTS ldbo.tblzonalmaster (czocode varchar(10), czoname varchar(100));
 INSERT INTO ldbo.tblzonalmaster VALUES ('WEST', 'WESTERN ZONE'), ('NORTH', 'NORTHERN ZONE');
-CREATE TABLE IF NOT EXISTS ldbo.branchho (branchcode varchar(10), branchname varchar(100));
-INSERT INTO ldbo.branchho VALUES ('HO', 'HEAD OFFICE'), ('MUM', 'MUMBAI');
+INSERT INTO ldbo.branchho (firmnumber, branchcode, branchname) VALUES ('1', 'MUM', 'MUMBAI');
 GRANT ALL ON ldbo.tblzonalmaster, ldbo.branchho TO dba;
 CREATE TABLE zensatro.tblempmaster (
   cempcode varchar(10) PRIMARY KEY, cempname varchar(100), cpannumber varchar(10), cbranchname varchar(100), czone varchar(10),
@@ -286,8 +285,6 @@ CREATE TABLE IF NOT EXISTS ldbo.tblmasterlabelidentifier (coldidentifier varchar
 GRANT ALL ON ldbo.tblmasterlabelidentifier TO dba;
 
 -- Product and Sub-product Masters.
-CREATE TABLE zensatro.tblproduct (cproductcode varchar(10) PRIMARY KEY, cproductname varchar(100), dstartdate date, denddate date,
-  capprovedby varchar(50), cremarks varchar(200));
 CREATE PROCEDURE zensatro.sp_product(OUT oresult varchar, IN icuact varchar, IN icproductcode varchar, IN icproductname varchar,
   IN idstartdate date, IN idenddate date, IN icapprovedby varchar, IN icremarks varchar)
 LANGUAGE plpgsql AS $$

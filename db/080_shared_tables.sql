@@ -1,0 +1,31 @@
+-- Tables that the screens of several groups read and write: one definition each, with the columns that every
+-- group's SQL names; each group's db file adds its own rows, naming its columns.
+
+-- The back office's schema LDBO, which the L&D screens name (also over the link @CMLDLINK, which is this database).
+CREATE SCHEMA ldbo;
+GRANT USAGE ON SCHEMA ldbo TO dba;
+ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo GRANT ALL ON TABLES TO dba;
+ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo GRANT ALL ON SEQUENCES TO dba;
+
+-- State and city look-ups.
+CREATE TABLE zensatro.tblstatelookup (cstate varchar(50) PRIMARY KEY);
+CREATE TABLE zensatro.tblcitylookup (ccity varchar(50) PRIMARY KEY);
+INSERT INTO zensatro.tblstatelookup VALUES ('MAHARASHTRA'), ('KARNATAKA');
+INSERT INTO zensatro.tblcitylookup VALUES ('MUMBAI'), ('BANGALORE');
+
+-- The exchanges and the segment each trades.
+CREATE TABLE zensatro.exchange (code varchar(10), cexchangename varchar(100), csegmentpermitted varchar(20));
+INSERT INTO zensatro.exchange VALUES ('NSE', 'NATIONAL STOCK EXCHANGE', 'CASH'), ('BSE', 'BOMBAY STOCK EXCHANGE', 'CASH'),
+  ('MCX', 'MULTI COMMODITY EXCHANGE', 'COMMODITY');
+
+-- The back office's accounts: clients, banks (fibstype "Bank ...") and terminals (ctermcode).
+CREATE TABLE zensatro.ldfibs (
+  firmnumber varchar(10), code varchar(20), oowncode varchar(20), fibsacct varchar(100), fibstype varchar(30),
+  ctermcode varchar(20), cbranchcode varchar(20), family varchar(20), groupcode varchar(20), subcode varchar(20)
+);
+
+-- Products: an L&D firm's products by number, and the product master's products by code.
+CREATE TABLE zensatro.tblproduct (
+  cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100), cproductcode varchar(10) UNIQUE,
+  cproductname varchar(100), dstartdate date, denddate date, capprovedby varchar(50), cremarks varchar(200)
+);
