@@ -49,10 +49,5 @@ Partial Class FrmClientMaster_New
     Friend Property lnrowfind As Integer
 
 
-    Friend WithEvents Repobpennydrop As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
-    Friend WithEvents Repoletxtpoaname As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents Repoletxtpoapan As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents Repoletxtpoamobile As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents Repoletxtpoaadd1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
 
 End Class

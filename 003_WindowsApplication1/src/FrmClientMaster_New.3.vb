@@ -131,7 +131,7 @@ Partial Public Class FrmClientMaster_New
     Dim repoGridLookUp2 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Dim repobpenny As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
     ''mITRaise Changes
-    Dim Repobpennydrop As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents Repobpennydrop As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
     ''mITRaise Changes end
     Dim Repobpennydropconfirm As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
     Dim repologintype As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
@@ -139,14 +139,14 @@ Partial Public Class FrmClientMaster_New
     Dim repoclntmasterlookup As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Dim repocnomreltype As New DevExpress.XtraEditors.Repository.RepositoryItemComboBox
 
-    Dim Repoletxtpoaname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim Repoletxtpoapan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim Repoletxtpoamobile As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Repoletxtpoaname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Repoletxtpoapan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Repoletxtpoamobile As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
     Dim Repoletxtpoamobileresi As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim Repoletxtpoaadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim Repoletxtpoaemailid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim Repoletxtpoacommon As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim Repoletxtpoaaadhar As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Repoletxtpoaadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Repoletxtpoaemailid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Repoletxtpoacommon As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Repoletxtpoaaadhar As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
 
     Dim repoGridLookUp3 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Dim repoGridLookUp4 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
@@ -159,129 +159,129 @@ Partial Public Class FrmClientMaster_New
     Dim repoDateEdit2 As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
     Dim repoDateEdit3 As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
 
-    Dim repolensdlHOLDERname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERPAN As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERMAPIN As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERPANFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
-    Dim repolensdlHOLDERISDCode As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
-    Dim repolensdlHOLDERMOBILE As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDEREMAIL As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERFATHERHUSBAND As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERNOOFAUTHSIGN As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERAUTHORIZATION As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDERCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDERPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDERSMS As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDERSAMEASPERM As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDERSAMEASCORR As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDERADD1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERADD2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERADD3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERCITY As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERPIN As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDERDOB As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
-    Dim repolensdlHOLDERNAMECHGRSN As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
-    Dim repolensdlHOLDEREMAILFAMILY As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDERMOBILEFAMILY As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDERSANNUALRPT As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDERAADHARUIDAI As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDERNMGUAR1STHLD As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlHOLDEROTHEREMAIL As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlHOLDEERREASONFORUID As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
-    Dim repolensdlNOMCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlNOMPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlnomname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomadd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomadd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomPin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomCity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomMobile As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomPhone As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomEmail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomPan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomrelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomdob As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
-    Dim repolensdlnomminor As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlincapind As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlnomRelation As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
-    Dim repolensdlNomPassportOCI As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlNompershare As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlNomDrivingLic As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomUID As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlnomVID As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlNMGUARCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlNMGUARPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolensdlguarname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlguaradd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlguaradd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlguaradd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlguarPin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlguarCity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlguarMobile As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlguarPhone As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlguarEmail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlguarPan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolensdlguarrelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERPAN As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERMAPIN As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERPANFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents repolensdlHOLDERISDCode As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents repolensdlHOLDERMOBILE As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDEREMAIL As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERFATHERHUSBAND As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERNOOFAUTHSIGN As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERAUTHORIZATION As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDERCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDERPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDERSMS As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDERSAMEASPERM As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDERSAMEASCORR As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDERADD1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERADD2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERADD3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERCITY As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERPIN As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDERDOB As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repolensdlHOLDERNAMECHGRSN As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents repolensdlHOLDEREMAILFAMILY As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDERMOBILEFAMILY As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDERSANNUALRPT As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDERAADHARUIDAI As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDERNMGUAR1STHLD As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlHOLDEROTHEREMAIL As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlHOLDEERREASONFORUID As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents repolensdlNOMCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlNOMPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlnomname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomadd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomadd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomPin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomCity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomMobile As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomPhone As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomEmail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomPan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomrelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomdob As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repolensdlnomminor As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlincapind As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlnomRelation As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents repolensdlNomPassportOCI As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlNompershare As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlNomDrivingLic As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomUID As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlnomVID As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlNMGUARCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlNMGUARPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolensdlguarname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlguaradd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlguaradd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlguaradd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlguarPin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlguarCity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlguarMobile As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlguarPhone As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlguarEmail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlguarPan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolensdlguarrelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
 
-    Dim repoleCDSlnomCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repoleCDSLnomPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolenomrelationship As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolenomresidual As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolenomminor As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolecdslincapind As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolenomcountry As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolenomstatus As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolenomfname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenommname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomlname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomadd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomadd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomPin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomCity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomState As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomPan As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
-    Dim repolenomEmail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomFax As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomISD As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomPhone As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomdob As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
-    Dim repolenomsetupdate As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
-    Dim repolenomUID As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomuidverification As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolenomRelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomPerShare As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomReason As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleNomPassportOCI As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleNomDrivingLic As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslnomguarCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolecdslnomguarPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolenomguarrelationship As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolenomguarresidual As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolenomguarcountry As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolenomguarstatus As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolenomguarfname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarmname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarlname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguaradd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguaradd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguaradd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarPin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarCity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarState As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarPan As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
-    Dim repolenomguarPanLD As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
-    Dim repolenomguarEmail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarFax As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarISD As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarPhone As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarUID As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarDOB As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
-    Dim repolenomguaruidverification As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolenomguarRelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarPerShare As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarReason As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleCDSlnomCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleCDSLnomPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomrelationship As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomresidual As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomminor As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolecdslincapind As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomcountry As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomstatus As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomfname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenommname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomlname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomadd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomadd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomPin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomCity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomState As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomPan As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents repolenomEmail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomFax As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomISD As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomPhone As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomdob As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repolenomsetupdate As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repolenomUID As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomuidverification As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomRelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomPerShare As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomReason As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleNomPassportOCI As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleNomDrivingLic As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslnomguarCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolecdslnomguarPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomguarrelationship As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomguarresidual As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomguarcountry As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomguarstatus As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomguarfname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarmname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarlname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguaradd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguaradd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguaradd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarPin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarCity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarState As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarPan As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents repolenomguarPanLD As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents repolenomguarEmail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarFax As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarISD As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarPhone As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarUID As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarDOB As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repolenomguaruidverification As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomguarRelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarPerShare As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarReason As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
 #End Region
 
 #Region "variable"
@@ -532,7 +532,7 @@ Partial Public Class FrmClientMaster_New
     Dim repoImageComboBox2 As New DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
     Dim repoGridLookUp10 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Dim repoGridLookUp11 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repobuteditverify As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repobuteditverify As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Dim repoGridLookUp12 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Dim repoGridLookUp13 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Dim repoGridLookUp14 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
@@ -586,28 +586,28 @@ Partial Public Class FrmClientMaster_New
     Dim repoGridLookUp52 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Dim repoGridLookUp53 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
 
-    Dim repotxtkrapan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtHUFCopan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkrauid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkraRelId As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkrapan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtHUFCopan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkrauid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraRelId As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
     Dim repoTextEdit1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkraname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkraadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkraadd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkraadd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkrapin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkracity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkraotherstate As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraadd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraadd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkrapin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkracity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraotherstate As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
     Dim repoGridLookUp54 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Dim repoGridLookUp55 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Dim repoGridLookUp56 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repotxtkradesignation As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkramobileno As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkraemailid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkranameasperpan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkraeid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkrarefid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repotxtkrarefcode As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkradesignation As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkramobileno As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraemailid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkranameasperpan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraeid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkrarefid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkrarefcode As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
 
     ''Email Id changes
     Dim Repolecdslemail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
@@ -630,70 +630,70 @@ Partial Public Class FrmClientMaster_New
     Dim repoTextEdit4 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
     Dim repoGridLookUp66 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
 
-    Dim repolecdslHOLDERCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolecdslHOLDERPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolecdslholdercountry As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolecdslholderPanVerCode As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolecdslholderaicode As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolecdslholdertitle As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholdersuffix As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderitcircle As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderreason As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderfname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholdermname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderlname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderlfahusname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderadd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderadd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderPin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderCity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderState As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderPan As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
-    Dim repolecdslholderEmail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderDob As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
-    Dim repolecdslholderISD As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderPhone As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolecdslholderUID As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repocdslholderuidverification As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolenomdriving As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenompassport As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomNo As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomchperadd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolenomchcorradd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolenomdelete As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolenomsetup As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
-    Dim repolenompanbut As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
-    Dim repolenomcdslincap As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repolenomguarNo As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repolenomguarchperadd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolenomguarchcorradd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repolenomguardelete As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repoleldguardob As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
-    Dim repoleldsameasperadd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repoleldsameascoradd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repoleldguarddelete As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repoleldnomdelete As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repoleldnomidproof As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repoleldnomproofnumber As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldnomprefix As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldguarprefix As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldnomtel2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldnomtel3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldguartel2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldguartel3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldnomvid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldguarvid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldguarsameasperadd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repoleldguarsameascoradd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repoleldnomrelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldguarrelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Dim repoleldnomstate As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repoleldguarstate As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repoleldnomdob As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
-    Dim repoleldnomrelation As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim repoleldnomminor As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Dim repoleCDSLHUFCOrelation As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolecdslHOLDERCORRFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolecdslHOLDERPERMFLAG As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolecdslholdercountry As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolecdslholderPanVerCode As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolecdslholderaicode As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolecdslholdertitle As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholdersuffix As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderitcircle As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderreason As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderfname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholdermname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderlname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderlfahusname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderadd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderadd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderPin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderCity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderState As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderPan As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents repolecdslholderEmail As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderDob As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repolecdslholderISD As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderPhone As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolecdslholderUID As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repocdslholderuidverification As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomdriving As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenompassport As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomNo As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomchperadd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomchcorradd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomdelete As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomsetup As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repolenompanbut As New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents repolenomcdslincap As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repolenomguarNo As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repolenomguarchperadd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomguarchcorradd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repolenomguardelete As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldguardob As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repoleldsameasperadd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldsameascoradd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldguarddelete As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldnomdelete As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldnomidproof As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repoleldnomproofnumber As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldnomprefix As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguarprefix As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldnomtel2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldnomtel3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguartel2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguartel3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldnomvid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguarvid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguarsameasperadd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldguarsameascoradd As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleldnomrelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldguarrelid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repoleldnomstate As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repoleldguarstate As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repoleldnomdob As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents repoleldnomrelation As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents repoleldnomminor As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repoleCDSLHUFCOrelation As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
 #End Region
 
 #Region "Lookup Variable"

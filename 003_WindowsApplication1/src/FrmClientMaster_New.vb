@@ -123,20 +123,7 @@ Partial Public Class FrmClientMaster_New
     ''' this assembly can reach only members 2 to 4 of those two groups.
     ''' </summary>
     Friend mnOldjob1 As Integer
-    Public mnOldjob3 As Integer
-    Public mnOldjob4 As Integer
-    Public mnOlddel2 As Integer
-    Public mnOlddel3 As Integer
-    Public mnOlddel4 As Integer
-    Public mnOldopt2 As Integer
-    Public mnOldopt3 As Integer
-    Public mnOldopt4 As Integer
-    Public mnOldfut2 As Integer
-    Public mnOldfut3 As Integer
-    Public mnOldfut4 As Integer
     Friend mnOldSLBM1 As Integer
-    Public mnOldSLBM3 As Integer
-    Public mnOldSLBM4 As Integer
     Friend mbdelbrok As Boolean
     Friend mboptbrok As Boolean
     Friend mbfutbrok As Boolean
@@ -162,7 +149,6 @@ Partial Public Class FrmClientMaster_New
     Friend mcbankname As String
     Friend mcbankbranch As String
     Friend mbbankchanged As Boolean
-    Public lnminamount As Long
     Friend repoImageCombo1 As RepositoryItemImageComboBox
     Friend repoImageCombo2 As RepositoryItemImageComboBox
     Friend repoImageCombo3 As RepositoryItemImageComboBox

@@ -231,4 +231,90 @@ Partial Public Class UsrGenInfo
             End If
         End If
     End Sub
+    Private Sub ctxtGencorrepin_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtGencorrepin.KeyDown
+        Dim objShow As New frmCommonSearch
+        Try
+            If gobjClientMaster.Uid = "" Then
+                Exit Sub
+            End If
+            If gaParameters(16) = "1186813" Then
+                ' Under Option Compare Text this test ignores case. A Nothing EditValue throws
+                ' here and ends in the handler below.
+                If UCase(Trim(leGencorrestate.EditValue.ToString())) <> "Other" Then
+                    If e.KeyCode = Keys.F2 Then
+                        ' These global search settings are read by the search form, so they must
+                        ' be set before ShowDialog.
+                        gcSearchType = "NSDL PINCode"
+                        gcSearchCriteria = UCase(leGencorrestate.Text)
+                        gcSearchKey = UCase(ctxtGencorrecity.Text)
+
+                        Dim Result As DialogResult = objShow.ShowDialog(Me)
+                        gcSearchType = ""
+                        If objShow.pcSearchRetString <> "" Then
+                            ' The search returns fields joined by "@@", and the PIN is the first
+                            ' one. Split on a non-empty string always yields element 0.
+                            Dim ArrStr() As String = Split(objShow.pcSearchRetString, "@@", -1, CompareMethod.Text)
+                            ctxtGencorrepin.Text = ArrStr(0).ToString()
+                        End If
+                    End If
+                End If
+            Else
+                If e.KeyCode = Keys.F2 Then
+                    gcSearchType = "KRA PIN Code State"
+                    Dim result As DialogResult = objShow.ShowDialog(Me)
+                    If objShow.pcSearchRetString <> "" Then
+                        Dim ArrStr() As String = Split(objShow.pcSearchRetString, "@@", -1, CompareMethod.Text)
+                        ctxtGencorrepin.Text = ArrStr(0).ToString.Trim
+                    End If
+                Else
+                    ' Spaces are blocked only in this branch; the other parameter path lets them
+                    ' through.
+                    If e.KeyCode = Keys.Space Then
+                        e.SuppressKeyPress = True
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+            ExceptionHand(ex, Nothing)
+        End Try
+    End Sub
+    Private Sub leGencorrestate_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles leGencorrestate.Validated
+        Try
+            If gobjClientMaster.Uid = "" Then
+                Exit Sub
+            End If
+            If gobjClientMaster.Uid = "New" Then
+                If ctxtGencorrecity.Text = "" Then
+                    If RTrim(leGencorrestate.Text) = "Unknown State" Then
+                        ctxtGencorrecity.Text = "Unknown City"
+                    End If
+                End If
+            End If
+            Dim CurrentState As String = Trim(leGencorrestate.Text)
+            ' If the KRA state lookups have no data source yet, their change handlers run here,
+            ' before setkrastate copies the state.
+            If gobjClientMaster.loUsrKRADetails.lefhkracorraddressstate.Properties.DataSource Is Nothing Then
+                gobjClientMaster.loUsrKRADetails.lefhkracorraddressstate_EditValueChanged(sender, e)
+            End If
+            If gobjClientMaster.loUsrKRADetails.lefhkrapfrstate.Properties.DataSource Is Nothing Then
+                gobjClientMaster.loUsrKRADetails.lefhkrapfrstate_EditValueChanged(sender, e)
+            End If
+            If Not chkInstitutionClient.Checked = True Then
+                gobjClientMaster.setkrastate("ctxtfhkracorrstate")
+                gobjClientMaster.setkrastate("ctxtfhkrapmstate")
+            End If
+
+            ' Only "Other" enables the free-text state field; any other state clears and disables
+            ' it.
+            If RTrim(leGencorrestate.Text) = "Other" Then
+                gobjClientMaster.loUsrKRADetails.ctxtfhkracorrstateother.Enabled = True
+            Else
+                gobjClientMaster.loUsrKRADetails.ctxtfhkracorrstateother.Text = ""
+                gobjClientMaster.loUsrKRADetails.ctxtfhkracorrstateother.Enabled = False
+            End If
+        Catch ex As Exception
+            ExceptionHand(ex, Nothing)
+        End Try
+    End Sub
+
 End Class

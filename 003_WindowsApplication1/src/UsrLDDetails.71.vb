@@ -132,7 +132,7 @@ Partial Public Class UsrLDDetails
     ''' This handles the nominee country's Validating event. It reloads the state list for the new
     ''' country before focus moves on.
     ''' </summary>
-    Private Sub leldnomineestate_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtldthnomcountry.Validating
+    Private Sub ctxtldthnomcountry_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtldthnomcountry.Validating
 
         If gblFrmClientMaster.DPType = "" Then
         Else
@@ -192,7 +192,7 @@ Partial Public Class UsrLDDetails
         End If
     End Sub
 
-    Private Sub leldguardianstate_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles leldthguarstate.Validating
+    Private Sub leldthguarstate_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles leldthguarstate.Validating
         If gblFrmClientMaster.DPType = "" Then
         Else
             If sender.Text = "" Then

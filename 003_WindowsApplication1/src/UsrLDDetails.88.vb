@@ -8,7 +8,7 @@ Partial Public Class UsrLDDetails
 
     Dim objValidate As clsValidate
 
-    Friend Sub leldfirmname_HandleCreated(sender As Object, e As EventArgs) Handles ctxtNSDLDDPIID.HandleCreated
+    Friend Sub ctxtNSDLDDPIID_HandleCreated(sender As Object, e As EventArgs) Handles ctxtNSDLDDPIID.HandleCreated
         Dim TempSQL As String = String.Empty
         Dim ErrMsg As String = String.Empty
         Try

@@ -28,4 +28,10 @@ Partial Class frmShowMultiDPNSDL
     Friend WithEvents ctxtPAN As DevExpress.XtraEditors.TextEdit
     Friend WithEvents stcLabelController As DevExpress.XtraEditors.StyleController
 
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+    Private WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Private WithEvents stcTextController As DevExpress.XtraEditors.StyleController
+    Private WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Private WithEvents ddpGenDOB As DevExpress.XtraEditors.DateEdit
 End Class

@@ -26,7 +26,7 @@ Partial Module generalmodule
 
                 DevExpress.XtraEditors.XtraMessageBox.Show("Enter Here ")
 
-                lcretstatus = ServiceEndpoint.CCMServiceClient.pancheckwithAPI(lcpanno, gcpanverifyapiurl, gcpanverifyserialno, gcpanverifyuserid, gcpanverifypswd, gcpanAPIVersion)
+                lcretstatus = ServiceEndpoint.CCMServiceClient.pancheckwithAPI(lcpanno, "", "", "", gcpanverifyapiurl, gcpanverifyserialno, gcpanverifyuserid, gcpanverifypswd, gcpanAPIVersion)
 
                 retcode = lcretstatus
             Else

@@ -920,6 +920,14 @@ Namespace DevExpress.XtraBars
         Public Function GetPopupContextMenu(c As Control) As PopupMenu
             Return Nothing
         End Function
+        ''' <summary>Raised when an item's link is pressed, with the link pressed before.</summary>
+        Public Event PressedLinkChanged As HighlightedLinkChangedEventHandler
+        Private _pressedLink As BarItemLink
+        Private Sub OnItemPressed(sender As Object, e As ItemClickEventArgs) Handles Me.ItemClick
+            Dim prev = _pressedLink
+            _pressedLink = e.Link
+            RaiseEvent PressedLinkChanged(Me, New HighlightedLinkChangedEventArgs(e.Link, prev))
+        End Sub
     End Class
 
     ''' <summary>A context menu of item links.</summary>
@@ -984,5 +992,17 @@ Namespace DevExpress.XtraBars
                 Return _menu IsNot Nothing AndAlso _menu.Visible
             End Get
         End Property
+    End Class
+
+    Public Delegate Sub HighlightedLinkChangedEventHandler(sender As Object, e As HighlightedLinkChangedEventArgs)
+
+    ''' <summary>The link now pressed or highlighted and the one before it.</summary>
+    Public Class HighlightedLinkChangedEventArgs
+        Inherits EventArgs
+        Public Sub New(link As BarItemLink, prevLink As BarItemLink)
+            Me.Link = link : Me.PrevLink = prevLink
+        End Sub
+        Public ReadOnly Property Link As BarItemLink
+        Public ReadOnly Property PrevLink As BarItemLink
     End Class
 End Namespace

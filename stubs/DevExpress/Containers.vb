@@ -1101,6 +1101,7 @@ Namespace DevExpress.XtraLayout
             Me.Control = control
             parent?.AddItem(Me)
         End Sub
+        Public Property AllowHide As Boolean = True
     End Class
 
     Public Class EmptySpaceItem
@@ -1198,6 +1199,11 @@ Namespace DevExpress.XtraLayout
             Items.Add(g)
             Return g
         End Function
+        ''' <summary>Raised when the group is shown (its tab page is selected).</summary>
+        Public Event Shown As EventHandler
+        Friend Sub RaiseShown()
+            RaiseEvent Shown(Me, EventArgs.Empty)
+        End Sub
     End Class
 
     Public Class GroupCaptionImageOptions
@@ -1218,8 +1224,20 @@ Namespace DevExpress.XtraLayout
         Inherits LayoutControlGroup
         Public ReadOnly Property TabPages As New LayoutItemCollection
         Public Property SelectedTabPage As LayoutControlGroup
+            Get
+                Return _selectedTabPage
+            End Get
+            Set(value As LayoutControlGroup)
+                Dim changed = value IsNot _selectedTabPage
+                _selectedTabPage = value
+                If changed Then value?.RaiseShown()
+            End Set
+        End Property
+        Private _selectedTabPage As LayoutControlGroup
         Public Property SelectedTabPageIndex As Integer
         Public Property ShowTabHeader As DefaultBoolean
+        Public Property HeaderOrientation As XtraTab.TabOrientation
+        Public Property MultiLine As DefaultBoolean
     End Class
 
     Public Class TabbedGroup

@@ -271,6 +271,11 @@ Namespace DevExpress.XtraEditors
         Public Sub EndUpdate()
             ResumeLayout()
         End Sub
+
+        Protected Overrides Sub OnMouseHover(e As EventArgs)
+            MyBase.OnMouseHover(e)
+            Item.RaiseMouseHover(Me, e)
+        End Sub
     End Class
 
     ''' <summary>A one-line text editor on a TextBox.</summary>

@@ -117,6 +117,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler Dgv.MouseDown, Sub(s, e) RaiseMouseDown(e)
             AddHandler Dgv.MouseUp, Sub(s, e) RaiseMouseUp(e)
             AddHandler Dgv.MouseMove, Sub(s, e) RaiseMouseMove(e)
+            AddHandler Dgv.MouseLeave, Sub(s, e) RaiseMouseLeave(e)
             AddHandler Dgv.GotFocus, Sub(s, e) RaiseGotFocus(e)
             AddHandler Dgv.LostFocus, Sub(s, e) RaiseLostFocus(e)
             AddHandler Dgv.CellMouseClick, Sub(s, e) OnCellMouseClick(e)

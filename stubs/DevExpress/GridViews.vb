@@ -456,5 +456,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub Print()
             ShowPrintPreview()
         End Sub
+        Public Event MouseLeave As EventHandler
+        Protected Sub RaiseMouseLeave(e As EventArgs)
+            RaiseEvent MouseLeave(Me, e)
+        End Sub
     End Class
 End Namespace

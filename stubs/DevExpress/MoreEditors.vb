@@ -100,10 +100,18 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function CreateEditor() As BaseEdit
             Return New MemoExEdit()
         End Function
+        Public Property AcceptsReturn As Boolean = True
     End Class
 End Namespace
 
 Namespace DevExpress.XtraEditors
+    ''' <summary>How a lookup's popup filters its rows by the typed text.</summary>
+    Public Enum PopupFilterMode
+        [Default]
+        StartsWith
+        Contains
+    End Enum
+
     ''' <summary>A look-up whose popup is a grid of the data source, with the columns of Properties.View.</summary>
     Public Class GridLookUpEditBase
         Inherits LookUpEditBase

@@ -163,6 +163,10 @@ Namespace DevExpress.XtraEditors.Repository
         Public Sub EndUpdate()
             OnChanged()
         End Sub
+        Public Event MouseHover As EventHandler
+        Friend Sub RaiseMouseHover(sender As Object, e As EventArgs)
+            RaiseEvent MouseHover(sender, e)
+        End Sub
     End Class
 
     Public Class RepositoryItemTextEdit

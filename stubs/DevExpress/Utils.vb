@@ -823,3 +823,35 @@ Namespace DevExpress.Utils
         End Sub
     End Class
 End Namespace
+
+Namespace DevExpress.Utils.Behaviors
+    ''' <summary>Holds the behaviors attached to a form's controls; none is attached here.</summary>
+    Public Class BehaviorManager
+        Inherits System.ComponentModel.Component
+        Implements System.ComponentModel.ISupportInitialize
+        Public Sub New()
+        End Sub
+        Public Sub New(container As System.ComponentModel.IContainer)
+            container?.Add(Me)
+        End Sub
+        Private Sub InitBegin() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Private Sub InitEnd() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.Data.Linq
+    ''' <summary>A server-mode data source over a query; here it hands its query on as a plain list source.</summary>
+    Public Class LinqServerModeSource
+        Inherits System.ComponentModel.Component
+        Implements System.ComponentModel.ISupportInitialize
+        Public Property QueryableSource As Object
+        Public Property KeyExpression As String
+        Public Property ElementType As Type
+        Private Sub InitBegin() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Private Sub InitEnd() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+End Namespace

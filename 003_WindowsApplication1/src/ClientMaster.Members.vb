@@ -1,0 +1,176 @@
+' Members that the client master's pieces (FrmClientMaster_New, its tab user controls and frmShowMultiDPNSDL) call
+' and no file holds: the delegate types of the events they declare, and the events their handlers name.
+
+' The events of FrmClientMaster_New that its toolbar and form pieces raise, with no arguments.
+Public Delegate Sub btnNewEventHandler()
+Public Delegate Sub btnSaveEventHandler()
+Public Delegate Sub btnEditEventHandler()
+Public Delegate Sub btnDeleteEventHandler()
+Public Delegate Sub btnLastEventHandler()
+Public Delegate Sub btnFirstEventHandler()
+Public Delegate Sub VerifyClickEvent1EventHandler()
+Public Delegate Sub CloseFormEventHandler()
+Public Delegate Sub evntValidClientIdentityEventHandler()
+Public Delegate Sub EvntPrintLienNoticeEventHandler()
+Public Delegate Sub EvntVerifySTCCEventHandler()
+Public Delegate Sub EvntVerifySTCIEventHandler()
+Public Delegate Sub evntverifyMVFEventHandler()
+Public Delegate Sub evntVerifySTPEventHandler()
+Public Delegate Sub evntVerifyBPEventHandler()
+Public Delegate Sub evntVerifyLLPEventHandler()
+
+Partial Public Class FrmClientMaster_New
+    ' The requests its browse, fetch, edit, cancel, close and search handlers answer.
+    Public Event ClientBrowseRequested()
+    Public Event FetchClient()
+    Public Event ClientEditRequested()
+    Public Event CancelClicked()
+    Public Event c987335012d1b5af0fb7369fb67316f35()
+    Public Event cc801fd4ec41dda59c620c3bba9375d64()
+
+    ''' <summary>
+    ''' Makes the tab user controls and puts each on its tab page, filling it; the pages of other firms' details
+    ''' (NORBENO, VELNEDEX, UTI, Dalvezo, stock holding) stay hidden.
+    ''' </summary>
+    Private Sub InitializeComponentMain()
+        Me.loUsrGenInfo = New UsrGenInfo(Me)
+        Me.loUsrKRADetails = New UsrKRADetails
+        Me.loUsrFATCADet = New UsrFATCADet
+        Me.loUsrNSDLDetails = New UsrNSDLDetails
+        Me.loUsrMultiFirm = New UsrMultiFirmDet
+        Me.loUsrLDDetails = New UsrLDDetails
+        Me.loUsrCDSLDetails = New UsrCDSLDetails
+        Me.loUsrNORBENODetails = New UsrNORBENODet
+        Me.loUsrJVDetails = New UsrJVDetails
+        Me.loUsrSpecDetails = New UsrSpecDet
+        Me.loUsrDalveZoDet = New UsrDalveZoDet
+        Me.loUsrStockHolding = New UsrStockHolding
+        Dim pages As New Dictionary(Of DevExpress.XtraTab.XtraTabPage, Control) From {
+            {tabgeneralinfo, loUsrGenInfo}, {tbpgkradetails, loUsrKRADetails}, {tbpagFatcaDetails, loUsrFATCADet},
+            {tablddetails, loUsrLDDetails}, {tabcdsldetails, loUsrCDSLDetails}, {tabnsdldetails, loUsrNSDLDetails},
+            {tbPageMultifirm, loUsrMultiFirm}, {tabpageNORBENODetails, loUsrNORBENODetails}, {tabpageVELNEDEXDetails, loUsrJVDetails},
+            {tabpageUTIDetails, loUsrSpecDetails}, {tbpagDalvezoSpecific, loUsrDalveZoDet}, {tbpagStkHoldPg, loUsrStockHolding}}
+        For Each page In pages
+            page.Value.Dock = DockStyle.Fill
+            page.Key.Controls.Add(page.Value)
+        Next
+        tabpageNORBENODetails.PageVisible = False
+        tabpageVELNEDEXDetails.PageVisible = False
+        tabpageUTIDetails.PageVisible = False
+        tbpagStkHoldPg.PageVisible = False
+        tbpagDalvezoSpecific.PageVisible = False
+    End Sub
+
+    ''' <summary>The menu item that opened the screen: the A/c type change item in that mode, else Client Master Setup.</summary>
+    Public ReadOnly Property Menu As DevExpress.XtraBars.BarButtonItem Implements IMenuDetails.Menu
+        Get
+            If gcClmastOption = "changeactype" Then Return My.Forms.frmMenu.ClientInfoforacchange
+            Return My.Forms.frmMenu.MastInfo
+        End Get
+    End Property
+End Class
+
+Partial Public Class UsrLDDetails
+    ' Controls whose events the L&D pieces handle and that no designer piece declares: the sub-broker lookups of
+    ' the segment grid and the nominee's pager and third phone.
+    Friend WithEvents RepoldSubbrokcode As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents Repoldsubbrk1and2 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents ctxtldnomineepager As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldnomineetel3 As DevExpress.XtraEditors.TextEdit
+End Class
+
+' The tab user controls are public, as the client master's fields that hold them are.
+Partial Public Class UsrSpecDet
+End Class
+Partial Public Class UsrNORBENODet
+End Class
+Partial Public Class UsrMultiFirmDet
+End Class
+Partial Public Class UsrKRADetails
+End Class
+Partial Public Class UsrJVDetails
+End Class
+Partial Public Class UsrFATCADet
+End Class
+Partial Public Class UsrDalveZoDet
+End Class
+
+''' <summary>
+''' Lays out the controls of the client master's tab user controls, whose designer files hold their fields but no
+''' InitializeComponent: names every part, gives each grid the view declared after it and each view the columns
+''' declared after it, and places every control in a layout item of the root group, three to a row.
+''' </summary>
+Friend Module ClientMasterLayout
+    Friend Sub Lay(owner As Control, lc As DevExpress.XtraLayout.LayoutControl, root As DevExpress.XtraLayout.LayoutControlGroup, parts As Object(), names As String())
+        If lc Is Nothing Then
+            lc = New DevExpress.XtraLayout.LayoutControl
+            lc.Name = "LayoutControl1"
+        End If
+        If root Is Nothing Then root = lc.Root
+        lc.SuspendLayout()
+        Dim grid As DevExpress.XtraGrid.GridControl = Nothing
+        Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Nothing
+        Dim loose As New List(Of Control)
+        Dim items As New List(Of DevExpress.XtraLayout.LayoutControlItem)
+        For i = 0 To parts.Length - 1
+            Dim part = parts(i)
+            If TypeOf part Is Control Then
+                CType(part, Control).Name = names(i)
+            ElseIf TypeOf part Is DevExpress.XtraLayout.BaseLayoutItem Then
+                CType(part, DevExpress.XtraLayout.BaseLayoutItem).Name = names(i)
+            ElseIf TypeOf part Is DevExpress.XtraGrid.Columns.GridColumn Then
+                CType(part, DevExpress.XtraGrid.Columns.GridColumn).Name = names(i)
+            ElseIf TypeOf part Is DevExpress.XtraGrid.Views.Base.BaseView Then
+                CType(part, DevExpress.XtraGrid.Views.Base.BaseView).Name = names(i)
+            ElseIf TypeOf part Is DevExpress.XtraEditors.Repository.RepositoryItem Then
+                CType(part, DevExpress.XtraEditors.Repository.RepositoryItem).Name = names(i)
+            End If
+            If TypeOf part Is DevExpress.XtraGrid.GridControl Then
+                grid = CType(part, DevExpress.XtraGrid.GridControl)
+                loose.Add(grid)
+            ElseIf TypeOf part Is DevExpress.XtraGrid.Views.Grid.GridView Then
+                view = CType(part, DevExpress.XtraGrid.Views.Grid.GridView)
+                If grid IsNot Nothing AndAlso grid.MainView Is Nothing Then grid.MainView = view
+            ElseIf TypeOf part Is DevExpress.XtraGrid.Columns.GridColumn Then
+                If view IsNot Nothing Then view.Columns.Add(CType(part, DevExpress.XtraGrid.Columns.GridColumn))
+            ElseIf TypeOf part Is DevExpress.XtraLayout.LayoutControl Then
+                If part IsNot lc Then loose.Add(CType(part, Control))
+            ElseIf TypeOf part Is Control Then
+                loose.Add(CType(part, Control))
+            ElseIf TypeOf part Is DevExpress.XtraLayout.LayoutControlItem AndAlso loose.Count > 0 Then
+                Dim item = CType(part, DevExpress.XtraLayout.LayoutControlItem)
+                item.Control = loose(loose.Count - 1)
+                loose.RemoveAt(loose.Count - 1)
+                items.Add(item)
+            End If
+        Next
+        For Each c In loose
+            items.Add(New DevExpress.XtraLayout.LayoutControlItem With {.Control = c, .Name = "lci" & c.Name})
+        Next
+        For k = 0 To items.Count - 1
+            Dim item = items(k)
+            item.TextVisible = False
+            item.Location = New Point((k Mod 3) * 330, (k \ 3) * 26)
+            item.Size = New Size(320, 24)
+            root.Items.Add(item)
+        Next
+        lc.Dock = DockStyle.Fill
+        lc.AutoScroll = True
+        lc.Root = root
+        owner.Controls.Add(lc)
+        lc.ResumeLayout(False)
+    End Sub
+End Module
+
+''' <summary>The data-access settings the client master's constructor clears when the program has no product name:
+''' its three SQL sources, the accounts spreadsheet and the vault folders.</summary>
+Friend Class ClientMasterDataAccess
+    Friend gcSQlsource As String() = {"", "", ""}
+    Friend gcAcctaXLDetails As String = ""
+    Friend gcVaultUnZipFolder As String = ""
+    Friend gcVaultSource As String = ""
+End Class
+
+Friend Module ClientMasterGlobals
+    Friend goclsDataAccess As New ClientMasterDataAccess
+End Module
