@@ -174,7 +174,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
                 .ShowDialog(Me)
             End With
             If loBrow.pcBrowRetString <> "" Then
-                Dim laBrow() As String = Split(loBrow.pcBrowRetString, "|")
+                Dim laBrow() As String = Split(loBrow.pcBrowRetString, ",")
                 GetFirmNumberGrid(laBrow(0), laBrow(1))
                 DisplayRecords(laBrow(0))
             End If

@@ -322,6 +322,33 @@ Public Class BranchTerminalTests
         Assert.Contains("GT01", terminals)
     End Sub
 
+    ''' <summary>The IP master's Excel button writes its list to the output folder; the file read back holds the addresses.</summary>
+    <Fact>
+    Public Sub IpListIsExportedToExcel()
+        LogIn()
+        Dim folder = CStr(GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcLocalOutPutFolder").GetValue(Nothing))
+        IO.Directory.CreateDirectory(folder.Replace("\", "/"))
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuIpMaster")
+                                     Toolbar(screen, "Excel")
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Dim message = shown.Single(Function(m) m.Contains("File Exported Successfully To : "))
+        Dim file = message.Substring(message.IndexOf(" : ") + 3).Replace("\", "/")
+        Dim text As New Text.StringBuilder
+        Using zip = IO.Compression.ZipFile.OpenRead(file)
+            For Each part In zip.Entries
+                Using reader As New IO.StreamReader(part.Open())
+                    text.Append(reader.ReadToEnd())
+                End Using
+            Next
+        End Using
+        Assert.Contains("10.0.0.1", text.ToString())
+    End Sub
+
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
     Private Shared Function Texts(c As Control) As String
         Dim fi = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
