@@ -48,6 +48,13 @@ Public Class WaitForm
         End Set
     End Property
 
+    ''' <summary>Shows (True) or closes (False) the window as Instance does, for the screens that set it through Loading.</summary>
+    Public WriteOnly Property Loading(Optional ByVal pCaption As Object = Nothing, Optional ByVal pOwner As Form = Nothing) As Object
+        Set(ByVal value As Object)
+            Instance(pCaption, pOwner) = value
+        End Set
+    End Property
+
     ''' <summary>The text the window shows; the screens change it as their work moves on.</summary>
     Public Property Caption As String
         Get
@@ -56,6 +63,19 @@ Public Class WaitForm
         Set(ByVal value As String)
             lblCaption.Text = value
             Refresh()
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The screens' other form of Instance(caption, owner) = True/False: WaitForm.Instance.Visible(caption, owner) = True
+    ''' shows the window with the caption, = False closes it; read, whether it shows.
+    ''' </summary>
+    Public Overloads Property Visible(ByVal pCaption As Object, Optional ByVal pOwner As Form = Nothing) As Boolean
+        Get
+            Return MyBase.Visible
+        End Get
+        Set(ByVal value As Boolean)
+            Instance(pCaption, pOwner) = value
         End Set
     End Property
 End Class

@@ -42,6 +42,19 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuChgPassword_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuChgPassword.ItemClick
+        If Not Checkrole("changepassword", "") Then
+            Exit Sub
+        End If
+        MainformDisplay()
+        ' Cleared just before the form is shown, so the password form does not start with the flag
+        ' still True from an earlier step.
+        pPasswordExpired = False
+        FrmChangePswd.MdiParent = Me
+        FrmChangePswd.Show()
+        mnuChgPassword.Enabled = False
+    End Sub
+
     Private Sub mnusubproduct_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnusubproduct.ItemClick
         MainformDisplay()
         FrmSubProductMaster.MdiParent = Me
@@ -49,6 +62,38 @@ Partial Public Class frmMenu
         mnusubproduct.Enabled = False
     End Sub
 
+
+    Private Sub mnumandatory_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnumandatory.ItemClick
+        ' The role check runs before any menu item is touched, so a refused user keeps every item
+        ' enabled and can try again.
+        If Not Checkrole("setresetmandatory", "") Then
+            Exit Sub
+        End If
+        ' This handler and mnuResetDisplay check the same role and disable the same four items, so
+        ' opening either form locks all four entries.
+        mnucompparameter.Enabled = False
+        mnCompany.Enabled = False
+        mnumandatory.Enabled = False
+        mnuResetDisplay.Enabled = False
+
+        FrmSetMandatory.MdiParent = Me
+        FrmSetMandatory.Show()
+        mnucompparameter.Enabled = False
+    End Sub
+
+    Private Sub mnuResetDisplay_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuResetDisplay.ItemClick
+        If Not Checkrole("setresetmandatory", "") Then
+            Exit Sub
+        End If
+        ' Same role and the same four items as mnumandatory, so the two entries lock each other.
+        mnucompparameter.Enabled = False
+        mnCompany.Enabled = False
+        mnumandatory.Enabled = False
+        mnuResetDisplay.Enabled = False
+
+        frmReset.MdiParent = Me
+        frmReset.Show()
+    End Sub
     Private Sub mnubractivation_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnubractivation.ItemClick
         ' Same effect as the Not Checkrole form used in the other handlers: a refused role exits
         ' before any form opens or any item is disabled.
@@ -57,6 +102,14 @@ Partial Public Class frmMenu
         frmBranchActivation.MdiParent = Me
         frmBranchActivation.Show()
         mnubractivation.Enabled = False
+    End Sub
+
+    Private Sub mnuutisubbrok_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuutisubbrok.ItemClick
+        MainformDisplay()
+        frmUtisubbrokerMast.MdiParent = Me
+        frmUtisubbrokerMast.Show()
+        mnuutisubbrok.Enabled = False
+
     End Sub
 
 End Class

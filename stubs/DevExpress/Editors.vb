@@ -505,6 +505,7 @@ Namespace DevExpress.XtraEditors
             MaskBox.WordWrap = Properties.WordWrap
             MaskBox.AcceptsTab = Properties.AcceptsTab
         End Sub
+        Public Property UseOptimizedRendering As Boolean
     End Class
 
     ''' <summary>A text editor with buttons beside it; a click raises ButtonClick.</summary>
@@ -591,7 +592,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnButtonClick(e As ButtonPressedEventArgs)
             Select Case e.Button.Kind
-                Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down
+                Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down, ButtonPredefines.[Default]
                     If IsPopupOpen Then ClosePopup() Else ShowPopup()
             End Select
         End Sub
@@ -815,6 +816,18 @@ Namespace DevExpress.XtraEditors
             If e.Handled Then Return Properties.GetKeyValueByDisplayText(Convert.ToString(e.DisplayValue))
             Return EditValue
         End Function
+
+        ''' <summary>A text set by code picks the row that shows it, as choosing it from the list does.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+                Dim key = If(String.IsNullOrEmpty(value), Nothing, Properties.GetKeyValueByDisplayText(value))
+                If key IsNot Nothing Then EditValue = key
+            End Set
+        End Property
 
         ''' <summary>The data row of the current value.</summary>
         Public Function GetSelectedDataRow() As Object

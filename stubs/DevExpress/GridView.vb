@@ -389,7 +389,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         ''' <summary>The value of a cell; columns without a data field keep the values set on them.</summary>
-        Public Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
+        Private Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
             Dim r = GetRow(rowHandle)
             If r Is Nothing Then Return Nothing
             Dim field = FieldOf(column)
@@ -400,6 +400,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim values As Dictionary(Of String, Object) = Nothing
             If _unbound.TryGetValue(RowKey(r), values) AndAlso values.ContainsKey(field) Then Return values(field)
             Return Nothing
+        End Function
+
+        Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
+            Return GetRowCellValue(rowHandle, CObj(fieldName))
         End Function
 
         Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
@@ -1111,8 +1115,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
             SaveLayoutToStream(stream)
         End Sub
 
+        ''' <summary>Restores the layout the stream holds; a stream that holds no layout (no XML) leaves the columns as they are.</summary>
         Public Sub RestoreLayoutFromStream(stream As IO.Stream)
             If stream Is Nothing Then Return
+            Dim first = stream.ReadByte()
+            While first = 32 OrElse first = 9 OrElse first = 10 OrElse first = 13 OrElse first = &HEF OrElse first = &HBB OrElse first = &HBF
+                first = stream.ReadByte()
+            End While
+            If first <> AscW("<"c) Then Return
+            stream.Seek(-1, IO.SeekOrigin.Current)
             Dim t As New DataTable()
             t.ReadXml(stream)
             ApplyLayout(t)
