@@ -349,6 +349,32 @@ Public Class BranchTerminalTests
         Assert.Contains("10.0.0.1", text.ToString())
     End Sub
 
+    ''' <summary>The NEAT terminal master registers a machine for the chosen firm and lists it.</summary>
+    <Fact>
+    Public Sub NeatTerminalIsRegistered()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim machines As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuNeatTerminalRegistration")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1"
+                                     Field(Of Control)(screen, "cTxtNeatTerminalMachine").Text = "NEATPC01"
+                                     Field(Of Control)(screen, "CmbSegment").Text = "Cash"
+                                     Field(Of Control)(screen, "cTxtTerminalID").Text = "NEAT0001"
+                                     Toolbar(screen, "Save")
+                                     Dim all = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVWAllData")
+                                     For r = 0 To all.RowCount - 1
+                                         machines.Add(CStr(all.GetRowCellValue(r, all.Columns(0))))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("NEATPC01", machines)
+    End Sub
+
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
     Private Shared Function Texts(c As Control) As String
         Dim fi = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
