@@ -358,3 +358,18 @@ BEGIN
     oresult := '99Record Updated Successfully';
   END IF;
 END $$;
+
+-- Oracle's DECODE with four search/result pairs (the CM proof grid's document date type), beyond orafce's three;
+-- as in Oracle, a NULL matches a NULL (or '') search.
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text,
+                                s4 anyelement, r4 text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
+              WHEN expr IS NOT DISTINCT FROM s2 OR (expr IS NULL AND s2::text = '') THEN r2
+              WHEN expr IS NOT DISTINCT FROM s3 OR (expr IS NULL AND s3::text = '') THEN r3
+              WHEN expr IS NOT DISTINCT FROM s4 OR (expr IS NULL AND s4::text = '') THEN r4 END
+$$;
+
+-- The product and the proof that the sub-product and CM document screens offer in their look-ups.
+INSERT INTO zensatro.tblproduct (cproductcode, cproductname) VALUES ('CASH', 'Cash Market');
+INSERT INTO zensatro.tblcmproof (cproofid, cproofdesc, cdocdatetype, ckracategory) VALUES ('POI', 'Proof of Identity', 'D', 'A');

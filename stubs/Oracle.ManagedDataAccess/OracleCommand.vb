@@ -121,8 +121,13 @@ Namespace Oracle.ManagedDataAccess.Client
                     If tables.Count = 0 Then tables.Add(New DataTable())
                     Return New OracleDataReader(New DataTableReader(tables.ToArray()), Nothing)
                 End If
-                Dim cmd = NewPgCommand(-1)
-                Return New OracleDataReader(cmd.ExecuteReader(behavior), cmd)
+                ' Oracle keeps a query's rows open beside the next command on the connection, where Npgsql allows
+                ' one reader at a time: the rows are read at once, so a reader left open does not block the next.
+                Using cmd = NewPgCommand(-1)
+                    Using r = cmd.ExecuteReader(behavior)
+                        Return New OracleDataReader(New DataTableReader(OracleDataReader.ToTable(r)), Nothing)
+                    End Using
+                End Using
             Catch ex As Exception
                 Throw OracleException.From(ex)
             End Try

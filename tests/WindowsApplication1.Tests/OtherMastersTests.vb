@@ -74,10 +74,18 @@ Public Class OtherMastersTests
         Return screen.GetType().GetProperty(name, Any).GetValue(screen)
     End Function
 
+    Private Shared Function Buttons(screen As Form) As IEnumerable(Of DevExpress.XtraBars.BarItem)
+        Dim bar = CType(screen.GetType().GetProperties(Any).First(Function(p) p.PropertyType Is GetType(DevExpress.XtraBars.BarManager)).GetValue(screen), DevExpress.XtraBars.BarManager)
+        Return bar.Items.Cast(Of DevExpress.XtraBars.BarItem)()
+    End Function
+
+    Private Shared Function HasButton(screen As Form, button As String) As Boolean
+        Return Buttons(screen).Any(Function(i) i.Name = button)
+    End Function
+
     ''' <summary>Clicks the screen's toolbar button of that name (Add, Edit, Delete, Save, Browse, Exit, ...).</summary>
     Private Shared Function Click(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
-        Dim bar = CType(screen.GetType().GetProperties(Any).First(Function(p) p.PropertyType Is GetType(DevExpress.XtraBars.BarManager)).GetValue(screen), DevExpress.XtraBars.BarManager)
-        Dim item = bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = button)
+        Dim item = Buttons(screen).Single(Function(i) i.Name = button)
         Assert.True(item.Enabled, button & " is disabled")
         Return Doing(Sub() item.PerformClick(), answer, pick)
     End Function
@@ -118,9 +126,17 @@ Public Class OtherMastersTests
     <InlineData("mnuBillCategoryMaster", "frmBillCategoryMaster", "ctxtBillCatCode", "ctxtBillCatDesc", "tblclbillcategory", "cbillcode", "cbillcategory", "BC1", "BC2", "Monthly", "Quarterly", "Monthly bill")>
     <InlineData("mnuISICmaster", "frmISICmaster", "ctxtisiclocalcode", "ctxtisiclocalDesc", "tblccmclisicmast", "clocalisiccode", "clocalisicdesc", "0111", "0112", "Growing of cereals", "Growing of rice", "Growing of wheat")>
     <InlineData("mnujrgschmmaster", "frmVELNEDEXSchemeMaster", "ctxtSchemeCode", "ntxtSchemeCharges", "tblvelnedexscheme", "cscheme", "nschemecharges", "SILVER", "GOLD", "250", "500", "300")>
+    <InlineData("mnuAccCategoryMaster", "frmAccCategoryMaster", "ctxtCategoryCode", "ctxtCategoryDesc", "tblclacccategory", "ccategorycode", "ccategorydesc", "LOW", "HIGH", "Low risk", "High risk", "Low risk clients")>
+    <InlineData("mnudocproofmaster", "frmCmProofMaster", "ctxtGroupcode", "ctxtGroupDescription", "tblcmproof", "cproofid", "cproofdesc", "ID", "ADDR", "Identity proof", "Address proof", "Proof of identity", "leDocumentDate=O;cmbKRAEntity=All")>
+    <InlineData("mnuEmployee", "frmEmployee", "ctxtEmployeecode", "ctxtEmployeename", "tblempmaster", "cempcode", "cempname", "E001", "E002", "Asha Rao", "Ravi Iyer", "Asha R Rao")>
+    <InlineData("mIntroducer", "frmIntroducerInfo", "ctxtIntroducerCode", "ctxtIntroducerName", "tblintroducer", "cintroducercode", "cintroducername", "IN1", "IN2", "Mehta Associates", "Shah Brothers", "Mehta and Associates")>
+    <InlineData("mnuproductmast", "FrmProductMaster", "ctxtProductcode", "ctxtProductName", "tblproduct", "cproductcode", "cproductname", "EQ", "MF", "Equity", "Funds", "Equities")>
+    <InlineData("mnusubproduct", "FrmSubProductMaster", "ctxtSubProductcode", "ctxtSubProductName", "tblsubproduct", "csubproductcode", "csubproductname", "SP1", "SP2", "Delivery", "Intraday", "Deliveries", "leProductCode=CASH")>
+    <InlineData("mnuProfileMaster", "frmProfileMaster", "ctxtProfileCode", "ctxtProfileName", "tblutiprofile", "nprofilecode", "cprofilename", "1", "2", "Conservative", "Aggressive", "Moderate")>
     Public Sub MasterAddsFindsModifiesAndDeletesThroughItsToolbar(item As String, screenName As String, codeBox As String, descBox As String, table As String,
                                                                  codeColumn As String, descColumn As String, first As String, second As String,
-                                                                 firstText As String, secondText As String, changedText As String)
+                                                                 firstText As String, secondText As String, changedText As String,
+                                                                 Optional choice As String = Nothing)
         Dim opened = Me.Opened(item, screenName)
         Try
             Assert.Equal({"Do You Want To Exit"}, Click(opened.Screen, "Exit"))
@@ -137,6 +153,10 @@ Public Class OtherMastersTests
                 Click(screen, "Add")
                 Type(screen, codeBox, row.Item1)
                 Type(screen, descBox, row.Item2)
+                ' The look-ups the screen needs picked, as "field=value;field=value".
+                For Each pick In If(choice, "").Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
+                    CType(Member(screen, pick.Split("="c)(0)), DevExpress.XtraEditors.BaseEdit).EditValue = pick.Split("="c)(1)
+                Next
                 Dim saved = Click(screen, "Save")
                 Assert.Equal(2, saved.Count)
             Next
@@ -152,9 +172,11 @@ Public Class OtherMastersTests
             Click(screen, "Save")
             Assert.Equal(changedText, CStr(Rows($"select {descColumn} from {table} where {codeColumn} = '{first}'").Rows(0)(0)))
 
-            Dim exported = Click(screen, "Excel")
-            Assert.Contains(first, exported)
-            Assert.Contains(changedText, exported)
+            If HasButton(screen, "Excel") Then
+                Dim exported = Click(screen, "Excel")
+                Assert.Contains(first, exported)
+                Assert.Contains(changedText, exported)
+            End If
 
             Click(screen, "Browse", pick:=second)
             Click(screen, "Delete")
