@@ -121,3 +121,77 @@ BEGIN
     oresult := '98 Unknown action ' || coalesce(icuact, '');
   END IF;
 END $$;
+
+-- Courier, introducer and analyst masters (one screen, FrmLDCourOrIntroOrAnalystMaster): a code per firm with its
+-- name and address. The courier's table is db/120's tblcourier, made after this file runs: its courier-master
+-- columns (cfirmnumber, ccourieraddress1-3, ccouriercity, ncourierpincode, ccourierstate, ccouriercountry) and a key of
+-- firm and code are not there yet, so the courier variant's save stops on them (README).
+CREATE TABLE zensatro.tblintroducer (
+  cfirmnumber varchar(10), cintroducercode varchar(10), cintroducername varchar(30), cintroduceraddress1 varchar(100),
+  cintroduceraddress2 varchar(100), cintroduceraddress3 varchar(100), cintroducercity varchar(15), nintroducerpincode numeric(6),
+  cintroducerstate varchar(20), cintroducercountry varchar(20));
+CREATE TABLE zensatro.tblanalyst (
+  cfirmnumber varchar(10), canalystcode varchar(10), canalystname varchar(30), canalystaddress1 varchar(100),
+  canalystaddress2 varchar(100), canalystaddress3 varchar(100), canalystcity varchar(15), nanalystpincode numeric(6),
+  canalyststate varchar(20), canalystcountry varchar(20));
+
+-- Add ("I": the code in each firm of the "~"-joined list), change ("U") or delete ("D") a courier, introducer or
+-- analyst (p_kind names the table and its column prefix). A refusal comes back as Oracle's user error ORA-20001.
+CREATE FUNCTION zensatro.save_ld_party(p_kind text, p_firms varchar, p_code varchar, p_name varchar, p_add1 varchar, p_add2 varchar,
+  p_add3 varchar, p_city varchar, p_pincode varchar, p_state varchar, p_country varchar, p_uact varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  t text := 'tbl' || p_kind;
+  firms varchar[] := array_remove(string_to_array(trim(coalesce(p_firms, '')), '~'), '');
+  n integer;
+BEGIN
+  IF cardinality(firms) = 0 AND p_uact <> 'U' THEN RETURN 'ORA-20001: Select a firm.'; END IF;
+  IF p_uact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM zensatro.%I WHERE c%scode = $1 AND cfirmnumber = ANY ($2)', t, p_kind) INTO n USING p_code, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: ' || initcap(p_kind) || ' Code ' || p_code || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO zensatro.%1$I (cfirmnumber, c%2$scode, c%2$sname, c%2$saddress1, c%2$saddress2, c%2$saddress3, c%2$scity,
+                    n%2$spincode, c%2$sstate, c%2$scountry) SELECT f, $1, $2, $3, $4, $5, $6, $7, $8, $9 FROM unnest($10) f', t, p_kind)
+      USING p_code, p_name, p_add1, p_add2, p_add3, p_city, nullif(trim(p_pincode), '')::numeric, p_state, p_country, firms;
+    RETURN '99~Saved Successfully.';
+  ELSIF p_uact = 'U' THEN
+    EXECUTE format('UPDATE zensatro.%1$I SET c%2$sname = $2, c%2$saddress1 = $3, c%2$saddress2 = $4, c%2$saddress3 = $5, c%2$scity = $6,
+                    n%2$spincode = $7, c%2$sstate = $8, c%2$scountry = $9 WHERE c%2$scode = $1', t, p_kind)
+      USING p_code, p_name, p_add1, p_add2, p_add3, p_city, nullif(trim(p_pincode), '')::numeric, p_state, p_country;
+    GET DIAGNOSTICS n = ROW_COUNT;
+    IF n = 0 THEN RETURN 'ORA-20001: ' || initcap(p_kind) || ' Code ' || p_code || ' does not exist.'; END IF;
+    RETURN '99~Updated Successfully.';
+  ELSIF p_uact = 'D' THEN
+    EXECUTE format('DELETE FROM zensatro.%I WHERE c%scode = $1 AND cfirmnumber = ANY ($2)', t, p_kind) USING p_code, firms;
+    GET DIAGNOSTICS n = ROW_COUNT;
+    IF n = 0 THEN RETURN 'ORA-20001: ' || initcap(p_kind) || ' Code ' || p_code || ' does not exist in the selected firms.'; END IF;
+    RETURN '99~Deleted Successfully.';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(p_uact, '');
+END $$;
+
+CREATE PROCEDURE zensatro.sp_ldcouriermast(OUT oresult varchar, IN icfirmnumber varchar, IN icfinancialyear varchar, IN iccouriercode varchar,
+  IN iccouriername varchar, IN iccourieraddress1 varchar, IN iccourieraddress2 varchar, IN iccourieraddress3 varchar, IN iccouriercity varchar,
+  IN incourierpincode varchar, IN iccourierstate varchar, IN iccouriercountry varchar, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_ld_party('courier', icfirmnumber, iccouriercode, iccouriername, iccourieraddress1, iccourieraddress2,
+    iccourieraddress3, iccouriercity, incourierpincode, iccourierstate, iccouriercountry, icuact);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_ldintroducermast(OUT oresult varchar, IN icfirmnumber varchar, IN icfinancialyear varchar, IN icintroducercode varchar,
+  IN icintroducername varchar, IN icintroduceraddress1 varchar, IN icintroduceraddress2 varchar, IN icintroduceraddress3 varchar,
+  IN icintroducercity varchar, IN inintroducerpincode varchar, IN icintroducerstate varchar, IN icintroducercountry varchar, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_ld_party('introducer', icfirmnumber, icintroducercode, icintroducername, icintroduceraddress1, icintroduceraddress2,
+    icintroduceraddress3, icintroducercity, inintroducerpincode, icintroducerstate, icintroducercountry, icuact);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_ldanalystmast(OUT oresult varchar, IN icfirmnumber varchar, IN icfinancialyear varchar, IN icanalystcode varchar,
+  IN icanalystname varchar, IN icanalystaddress1 varchar, IN icanalystaddress2 varchar, IN icanalystaddress3 varchar, IN icanalystcity varchar,
+  IN inanalystpincode varchar, IN icanalyststate varchar, IN icanalystcountry varchar, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_ld_party('analyst', icfirmnumber, icanalystcode, icanalystname, icanalystaddress1, icanalystaddress2,
+    icanalystaddress3, icanalystcity, inanalystpincode, icanalyststate, icanalystcountry, icuact);
+END $$;

@@ -86,7 +86,8 @@ Public Class LdGeneralMastersTests
 
     ''' <summary>Clicks the screen's toolbar button by its caption, as LD_ToolBar names it.</summary>
     Private Shared Function Click(form As Form, button As String, reply As String) As List(Of String)
-        Dim bar As DevExpress.XtraBars.BarManager = Field(form, "LDBarManager")
+        Dim holder As Object = If(form.GetType().GetProperty("LDBarManager", Any) IsNot Nothing, form, Field(form, "mnuBarAutomate"))
+        Dim bar As DevExpress.XtraBars.BarManager = holder.GetType().GetProperty(If(holder Is form, "LDBarManager", "brMainMenu"), Any).GetValue(holder)
         Dim item = bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = button)
         Return Replying(reply, Sub()
                                    item.PerformClick()
@@ -199,6 +200,31 @@ Public Class LdGeneralMastersTests
 
             Assert.Contains("ZENSATRO -Trading Member Master:  Record Deleted Successfully", Click(screen, "Delete", "Yes"))
             Assert.Empty(Rows(Field(screen, "grConTradingMember")).Select("CTMClientCode = 'TMC01'"))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub IntroducerMasterSavesAnIntroducerForItsFirms()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuLDIntroducer", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmLDCourOrIntroOrAnalystMaster")
+            Click(screen, "Add", "OK")
+            Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+            Field(screen, "ctxtCode").Text = "I01"
+            Field(screen, "ctxtName").Text = "Ravi Introducer"
+            Field(screen, "ctxtAdd1").Text = "1 Park Road"
+            Field(screen, "ntxtPincode").Text = "400001"
+            Assert.Contains(Click(screen, "Save", "Yes"), Function(m) m = "ZENSATRO - Ld  Introducer Master: Saved Successfully.")
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
