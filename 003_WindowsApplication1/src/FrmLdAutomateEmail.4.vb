@@ -234,7 +234,7 @@ Partial Public Class FrmLdAutomateEmail
 
     End Sub
 
-    Public Sub OnAdd() Implements IZensatroOperation.OnAdd
+    Public Sub OnAdd()
         mnuBarAutomate.moLdcommFunc.LD_EnableChange(Me, True)
         FillGridControl("9999999")
         grconFirmDetails.DataSource = Nothing
@@ -244,7 +244,7 @@ Partial Public Class FrmLdAutomateEmail
         ClearCheckedListBox(chkCboEditFirmNo)
         chkCboEditFirmNo.Focus()
     End Sub
-    Public Sub OnBrowse() Implements IZensatroOperation.OnBrowse
+    Public Sub OnBrowse()
         Dim lcQuery As String = ""
         lcQuery = moMasterDetails.getLDAutomateEmail(goCCMOperations, 5, "", "", mcConType)
         Dim loBrowse As New FrmCommonBrowse
@@ -271,7 +271,7 @@ Partial Public Class FrmLdAutomateEmail
 
         End With
     End Sub
-    Public Sub OnFind() Implements IZensatroOperation.OnFind
+    Public Sub OnFind()
         Dim lcQuery As String = ""
         lcQuery = moMasterDetails.getLDAutomateEmail(goCCMOperations, 5, "", "", mcConType)
         If mcConType = "BIPSQL" Then
@@ -300,10 +300,10 @@ Partial Public Class FrmLdAutomateEmail
         End If
     End Sub
 
-    Public Sub OnDelete() Implements IZensatroOperation.OnDelete
+    Public Sub OnDelete()
 
     End Sub
-    Public Sub OnEdit() Implements IZensatroOperation.OnEdit
+    Public Sub OnEdit()
         grVwFirmDetails.OptionsBehavior.Editable = True
         grvwReportDetail.OptionsBehavior.Editable = True
         ' Firm selection is locked while editing, so the saved rows stay tied to the firms loaded
@@ -311,7 +311,7 @@ Partial Public Class FrmLdAutomateEmail
         chkCboEditFirmNo.Enabled = False
     End Sub
 
-    Public Sub OnSave() Implements IZensatroOperation.OnSave
+    Public Sub OnSave()
 
         ' Yes validates, writes and sends the file, then registers the setup. No discards the
         ' changes through CommonAfterOperation. Cancel leaves the form as it is.
@@ -335,7 +335,7 @@ Partial Public Class FrmLdAutomateEmail
         End Select
     End Sub
 
-    Public Sub Onexcel() Implements IZensatroOperation.Onexcel
+    Public Sub Onexcel()
         Try
             ccm_SetExcel(grVWAllData, Me, True, Nothing, Nothing, False, False, False)
         Catch ex As Exception
@@ -345,41 +345,41 @@ Partial Public Class FrmLdAutomateEmail
         End Try
     End Sub
 
-    Public Sub frmAdd() Implements IOperationRole.frmAdd
+    Public Sub frmAdd() Implements IZensatroOperation.frmAdd
         OnAdd()
     End Sub
 
-    Public Sub frmBrowse() Implements IOperationRole.frmBrowse
+    Public Sub frmBrowse() Implements IZensatroOperation.frmBrowse
         OnBrowse()
     End Sub
 
-    Public Sub frmDelete() Implements IOperationRole.frmDelete
+    Public Sub frmDelete() Implements IZensatroOperation.frmDelete
         OnDelete()
     End Sub
 
-    Public Sub frmEdit() Implements IOperationRole.frmEdit
+    Public Sub frmEdit() Implements IZensatroOperation.frmEdit
         OnEdit()
     End Sub
 
-    Public Sub frmExcel() Implements IOperationRole.frmExcel
+    Public Sub frmExcel() Implements IZensatroOperation.frmExcel
         Onexcel()
     End Sub
 
-    Public Sub frmExit() Implements IOperationRole.frmExit
+    Public Sub frmExit() Implements IZensatroOperation.frmExit
     End Sub
 
-    Public Sub frmFind() Implements IOperationRole.frmFind
+    Public Sub frmFind() Implements IZensatroOperation.frmFind
         OnFind()
     End Sub
 
-    Public Sub frmRefresh() Implements IOperationRole.frmRefresh
+    Public Sub frmRefresh() Implements IZensatroOperation.frmRefresh
     End Sub
 
-    Public Sub frmSave() Implements IOperationRole.frmSave
+    Public Sub frmSave() Implements IZensatroOperation.frmSave
         OnSave()
     End Sub
 
-    Public Function GetOperationRole() As CCMService.Authentication.CCMRole Implements IOperationRole.GetOperationRole
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         Return New CcmRole("33", "Add new Repo", "TRANSACTION", Me)
     End Function
 End Class

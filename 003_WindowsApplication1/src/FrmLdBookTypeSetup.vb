@@ -68,7 +68,7 @@ Public Class FrmLdBookTypeSetup
     ''' Lnstr indexes moDataTable and pFirmNo picks the matching firm among the fetched rows. If no
     ''' row matches, or pFirmNo is Nothing, the first fetched row is shown.
     ''' </summary>
-    Public Sub DisplayRecord(Optional ByVal Lnstr As Integer = ZERO_VAL, Optional pFirmNo As String = Nothing) Implements IZensatroOperation.DisplayRecord
+    Public Sub DisplayRecord(Optional ByVal Lnstr As Integer = ZERO_VAL, Optional pFirmNo As String = Nothing)
 
         If moDataTable.Rows.Count = 0 Then
 
@@ -416,7 +416,7 @@ Public Class FrmLdBookTypeSetup
     ''' The wheel is only blocked while the exchange popup is closed; scrolling inside an open popup
     ''' is left alone.
     ''' </summary>
-    Private Sub leexchange_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles leexchange.Properties.MouseWheel
+    Private Sub leexchange_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles leexchange.MouseWheel
         If leexchange.IsPopupOpen = CALL_FAILED Then
             If FrmInputTopPartDtlsIsEmpty() = CALL_FAILED Then
                 DevExpress.Utils.DXMouseEventArgs.GetMouseArgs(e).Handled = True

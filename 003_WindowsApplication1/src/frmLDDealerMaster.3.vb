@@ -17,7 +17,7 @@ Partial Public Class frmLDDealermaster
     ''' Shows row Lnstr of moDataTable, re-read from the database; with pFirmNo set, the row for
     ''' that firm is shown instead of the first row returned.
     ''' </summary>
-    Public Sub DisplayRecord(Optional Lnstr As Integer = 0, Optional pFirmNo As String = Nothing) Implements IZensatroOperation.DisplayRecord
+    Public Sub DisplayRecord(Optional Lnstr As Integer = 0, Optional pFirmNo As String = Nothing)
         ' With no loaded rows there is no dealer code to query, so the form is left as it is.
         If moDataTable.Rows.Count = 0 Then
             Exit Sub

@@ -20,7 +20,7 @@ Partial Public Class FrmLdExchangeCreation
     ''' Lnstr is the row index into moDataTable and also becomes the navigator position. pFirmNo
     ''' picks which firm's row of the fetched detail is shown.
     ''' </summary>
-    Public Sub DisplayRecord(Optional ByVal Lnstr As Integer = 0, Optional ByVal pFirmNo As String = Nothing) Implements IZensatroOperation.DisplayRecord
+    Public Sub DisplayRecord(Optional ByVal Lnstr As Integer = 0, Optional ByVal pFirmNo As String = Nothing)
         Dim prkey As String
 
 

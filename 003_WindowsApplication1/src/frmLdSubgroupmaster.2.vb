@@ -22,7 +22,7 @@ Partial Public Class frmLdSubgroupmaster
     ''' </summary>
     Public Sub DisplayRecord(
             Optional ByVal Lnstr As Integer = Nothing,
-            Optional ByVal pFirmNo As String = Nothing) Implements IZensatroOperation.DisplayRecord
+            Optional ByVal pFirmNo As String = Nothing)
 
         If moDataTable.Rows.Count = 0 Then
             Exit Sub
