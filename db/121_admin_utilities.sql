@@ -143,3 +143,9 @@ END $$;
 -- The FTP host (Company Parameter) that the screens send their files to: this machine; an FTP server on port
 -- 2121 that stores them in the import folder (/tmp/ccm/utl_file) completes the route.
 UPDATE zensatro.tblparameter SET chostname = 'ftp://127.0.0.1/', nportnumber = 2121, cloginuser = 'ccm', cloginpassword = 'ccm';
+
+-- frmwatermark: the report watermark it edits, stored as the file its print preview saves, with the user who stored it.
+CREATE TABLE zensatro.tblreportwatermark (
+    report bytea,
+    cupdatedby varchar(100)
+);

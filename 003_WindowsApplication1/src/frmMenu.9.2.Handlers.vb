@@ -206,13 +206,6 @@ Partial Public Class frmMenu
         mnulddealer.Enabled = False
     End Sub
 
-    Private Sub mnuwatermark_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuwatermark.ItemClick
-        ' MainformDisplay is not called before showing this screen.
-        frmwatermark.MdiParent = Me
-        frmwatermark.Show()
-        mnuwatermark.Enabled = False
-    End Sub
-
     Private Sub mnuldzonal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldzonal.ItemClick
         MainformDisplay()
         frmLDZonalmaster.MdiParent = Me

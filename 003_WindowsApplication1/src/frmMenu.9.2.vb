@@ -267,4 +267,11 @@ Partial Public Class frmMenu
 
     End Sub
 
+
+    Private Sub mnuwatermark_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuwatermark.ItemClick
+        ' MainformDisplay is not called before showing this screen.
+        frmwatermark.MdiParent = Me
+        frmwatermark.Show()
+        mnuwatermark.Enabled = False
+    End Sub
 End Class

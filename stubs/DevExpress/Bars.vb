@@ -474,6 +474,11 @@ Namespace DevExpress.XtraBars
         End Sub
     End Class
 
+    ''' <summary>The bar item that lists the manager's toolbars.</summary>
+    Public Class BarToolbarsListItem
+        Inherits BarItem
+    End Class
+
     Public Class BarSubItem
         Inherits BarCustomContainerItem
         Public Sub New()

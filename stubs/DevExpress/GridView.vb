@@ -741,7 +741,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Widens a column to its header and cell texts.</summary>
         Friend Sub BestFitColumn(c As GridColumn)
-            Dim font = If(Dgv?.Font, Control.DefaultFont)
+            Dim font = If(Dgv?.Font, System.Windows.Forms.Control.DefaultFont)
             Dim w = TextRenderer.MeasureText(c.GetCaption, font).Width
             For h = 0 To Math.Min(RowCount, 1000) - 1
                 w = Math.Max(w, TextRenderer.MeasureText(GetRowCellDisplayText(h, CObj(c)), font).Width)

@@ -65,7 +65,7 @@ Namespace DevExpress.XtraReports.UI
     ''' <summary>A WinForms control printed in a report: its text is printed, a grid its column captions and rows.</summary>
     Public Class WinControlContainer
         Inherits XRControl
-        Public Property WinControl As Control
+        Public Property WinControl As System.Windows.Forms.Control
         Protected Overrides Function PrintedText() As String
             Return WinControl?.Text
         End Function
@@ -349,7 +349,7 @@ End Namespace
 Namespace DevExpress.XtraPdfViewer
     ''' <summary>Holds a PDF document; shows its name and page count (pages are not drawn).</summary>
     Public Class PdfViewer
-        Inherits Control
+        Inherits System.Windows.Forms.Control
         Private ReadOnly _label As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter}
         Public Property DocumentBytes As Byte()
         Public Property DocumentFilePath As String

@@ -316,6 +316,12 @@ Namespace DevExpress.XtraPrinting.Drawing
             doc.Load(path)
             Text = doc.DocumentElement.SelectSingleNode("Text")?.InnerText
         End Sub
+
+        Public Sub SaveToXml(path As String)
+            Dim doc As New System.Xml.XmlDocument
+            doc.AppendChild(doc.CreateElement("Watermark")).AppendChild(doc.CreateElement("Text")).InnerText = If(Text, "")
+            doc.Save(path)
+        End Sub
     End Class
 
 End Namespace
@@ -325,4 +331,121 @@ Namespace DevExpress.Drawing.Printing
         A4 = 9
         Tabloid = 3
     End Enum
+End Namespace
+
+Namespace DevExpress.XtraPrinting
+    ''' <summary>The document a report prints to, with its watermark.</summary>
+    Public Class PrintingSystem
+        Public Property Watermark As New Global.DevExpress.XtraPrinting.Drawing.Watermark
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraPrinting.Control
+    ''' <summary>The preview of a printing system: shows its watermark text over a blank page.</summary>
+    Public Class PrintControl
+        Inherits System.Windows.Forms.Panel
+        Private _system As New Global.DevExpress.XtraPrinting.PrintingSystem
+        Public Property IsMetric As Boolean
+        Public Property TooltipFont As Font
+        Friend Property Manager As Global.DevExpress.XtraPrinting.Preview.PrintBarManager
+
+        Public Property PrintingSystem As Global.DevExpress.XtraPrinting.PrintingSystem
+            Get
+                Return _system
+            End Get
+            Set(value As Global.DevExpress.XtraPrinting.PrintingSystem)
+                _system = value
+                If Manager IsNot Nothing Then
+                    For Each item In Manager.Items.OfType(Of Global.DevExpress.XtraPrinting.Preview.PrintPreviewBarItem)()
+                        If item.Command = PrintingSystemCommand.Watermark Then item.Enabled = value IsNot Nothing
+                    Next
+                End If
+                Invalidate()
+            End Set
+        End Property
+
+        ''' <summary>Runs a bar command on the document: Watermark asks for the watermark's text.</summary>
+        Friend Sub Execute(command As PrintingSystemCommand)
+            If command = PrintingSystemCommand.Watermark AndAlso _system IsNot Nothing Then
+                _system.Watermark.Text = Microsoft.VisualBasic.Interaction.InputBox("Watermark text", "Watermark", _system.Watermark.Text)
+                Invalidate()
+            End If
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If _system IsNot Nothing AndAlso Not String.IsNullOrEmpty(_system.Watermark.Text) Then
+                TextRenderer.DrawText(e.Graphics, _system.Watermark.Text, Font, ClientRectangle, Color.Gray, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            End If
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraPrinting.Preview
+    ''' <summary>The bar manager of a print preview: its bar items run their commands on its PrintControl.</summary>
+    Public Class PrintBarManager
+        Inherits Global.DevExpress.XtraBars.BarManager
+        Private _control As Global.DevExpress.XtraPrinting.Control.PrintControl
+        Public Property PreviewBar As Global.DevExpress.XtraBars.Bar
+        Public Property ImageStream As Object
+        Public Sub New()
+        End Sub
+        Public Sub New(container As System.ComponentModel.IContainer)
+            MyBase.New(container)
+        End Sub
+        Public Property PrintControl As Global.DevExpress.XtraPrinting.Control.PrintControl
+            Get
+                Return _control
+            End Get
+            Set(value As Global.DevExpress.XtraPrinting.Control.PrintControl)
+                _control = value
+                If value IsNot Nothing Then value.Manager = Me
+            End Set
+        End Property
+    End Class
+
+    Public Class PreviewBar
+        Inherits Global.DevExpress.XtraBars.Bar
+    End Class
+
+    Public Class PrintPreviewBarItem
+        Inherits Global.DevExpress.XtraBars.BarButtonItem
+        Public Property Command As PrintingSystemCommand
+        Protected Overrides Sub OnClick(e As Global.DevExpress.XtraBars.ItemClickEventArgs)
+            MyBase.OnClick(e)
+            TryCast(Manager, PrintBarManager)?.PrintControl?.Execute(Command)
+        End Sub
+    End Class
+
+    Public Class PrintPreviewBarCheckItem
+        Inherits Global.DevExpress.XtraBars.BarCheckItem
+        Public Property Command As PrintingSystemCommand
+    End Class
+
+    Public Class PrintPreviewSubItem
+        Inherits Global.DevExpress.XtraBars.BarSubItem
+        Public Property Command As PrintingSystemCommand
+    End Class
+
+    Public Class PrintPreviewStaticItem
+        Inherits Global.DevExpress.XtraBars.BarStaticItem
+        Public Property Type As String
+    End Class
+
+    Public Class ProgressBarEditItem
+        Inherits Global.DevExpress.XtraBars.BarEditItem
+    End Class
+
+    Public Class ZoomBarEditItem
+        Inherits Global.DevExpress.XtraBars.BarEditItem
+    End Class
+
+    Public Class ZoomTrackBarEditItem
+        Inherits Global.DevExpress.XtraBars.BarEditItem
+        Public Property Range As Integer()
+    End Class
+
+    Public Class PrintPreviewRepositoryItemComboBox
+        Inherits Global.DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    End Class
 End Namespace

@@ -613,6 +613,7 @@ Namespace DevExpress.XtraReports.UI
         Public Property Dpi As Single = 100
         Public ReadOnly Property ExportOptions As New ExportOptions
         Public Property Watermark As New XRWatermark
+        Public ReadOnly Property PrintingSystem As New Global.DevExpress.XtraPrinting.PrintingSystem
         Public Event DataSourceDemanded As EventHandler
 
         Public Sub New()

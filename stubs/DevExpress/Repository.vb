@@ -684,6 +684,15 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
         Public ReadOnly Property Items As New RepositoryItemCollection
     End Class
+    ''' <summary>The settings of a zoom track bar on a bar.</summary>
+    Public Class RepositoryItemZoomTrackBar
+        Inherits RepositoryItem
+        Public Property Maximum As Integer = 100
+        Public Property Middle As Integer = 50
+        Public Property Alignment As DevExpress.Utils.VertAlignment
+        Public Property ScrollThumbStyle As ScrollThumbStyle
+    End Class
+
 End Namespace
 
 Namespace DevExpress.Data

@@ -330,6 +330,13 @@ Namespace DevExpress.XtraPrinting
         SendXps
         ExportDocx
         SendDocx
+        Background
+        File
+        PageLayout
+        PageLayoutContinuous
+        PageLayoutFacing
+        StopPageBuilding
+        View
     End Enum
 End Namespace
 

@@ -277,4 +277,26 @@ Public Class AdminUtilitiesTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub WatermarkIsSavedAndShownAgainWhenTheScreenOpens()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmwatermark)(menu, "mnuwatermark")
+            Dim preview = CType(Member(screen, "PrintControl1"), DevExpress.XtraPrinting.Control.PrintControl)
+            ' The text the preview bar's Watermark button asks for.
+            preview.PrintingSystem.Watermark.Text = "H21 DRAFT"
+            Assert.Contains("Update Watermark image Successfully", AnsweringYes(Sub() CType(Member(screen, "cmdSaveWatermark"), DevExpress.XtraBars.BarItem).PerformClick()))
+            screen.Dispose()
+            CType(Member(menu, "mnuwatermark"), DevExpress.XtraBars.BarItem).Enabled = True
+            screen = Open(Of WindowsApplication1.frmwatermark)(menu, "mnuwatermark")
+            preview = CType(Member(screen, "PrintControl1"), DevExpress.XtraPrinting.Control.PrintControl)
+            Assert.Equal("H21 DRAFT", preview.PrintingSystem.Watermark.Text)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
 End Class
