@@ -149,3 +149,25 @@ CREATE TABLE zensatro.tblreportwatermark (
     report bytea,
     cupdatedby varchar(100)
 );
+
+-- frmMenuSec: the other program's parameter and user tables that its queries (TORVEDOR's getMenusec) read,
+-- the user list its F2 search shows, and its save, which reads the rights file (name, True/False, form, menu
+-- index, level, remarks; a last line 99) from the import folder and shows or hides those menu rows of the operator.
+CREATE TABLE zensatro.sydpara (tcvariables9 varchar(4000));
+CREATE TABLE zensatro.syduser (nuser_logname varchar(100), nuser_fname text);
+CREATE VIEW zensatro.vmv_user_info AS
+SELECT coperator AS userid, coperator AS username FROM zensatro.tbluserlevel;
+CREATE SCHEMA IF NOT EXISTS lpadmin;
+GRANT USAGE ON SCHEMA lpadmin TO PUBLIC;
+CREATE PROCEDURE lpadmin.lp_login_sec_bulkmenusec(OUT oresult varchar, imod_nmodid varchar, imenu_ref varchar,
+    iuser_rights varchar, istrfilename varchar, iuser_code varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[];
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), istrfilename) LOOP
+    CONTINUE WHEN array_length(r, 1) < 5;
+    UPDATE zensatro.tblmenu SET crestrict = CASE WHEN trim(r[2]) = 'True' THEN 'N' ELSE 'Y' END
+    WHERE upper(coperator) = upper(trim(iuser_rights)) AND nmenuindex = trim(r[4])::numeric;
+  END LOOP;
+  oresult := '99Menu Rights Saved Successfully';
+END $$;

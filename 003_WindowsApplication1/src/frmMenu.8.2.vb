@@ -266,4 +266,14 @@ Partial Public Class frmMenu
         mnecommbrmaster.Enabled = False
     End Sub
 
+
+    Private Sub mnusetmenulevel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnusetmenulevel.ItemClick
+        Dim prole As String = "setresetmenu"
+        Dim pchoice As String = ""
+        If Checkrole(prole, pchoice) = False Then Exit Sub
+        MainformDisplay()
+        frmMenuSec.MdiParent = Me
+        frmMenuSec.Show()
+        mnusetmenulevel.Enabled = False
+    End Sub
 End Class

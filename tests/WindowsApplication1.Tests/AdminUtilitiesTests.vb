@@ -299,4 +299,26 @@ Public Class AdminUtilitiesTests
             menu.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SetMenuLevelAsksForTheOperatorThenSavesTheOperatorsRights()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmMenuSec)(menu, "mnusetmenulevel")
+                Dim refresh = CType(Member(screen, "cmdRefresh"), Button)
+                Assert.Equal({"Please Select Operator..."}, AnsweringYes(Sub() refresh.PerformClick()))
+                CType(Member(screen, "ctxtOperator"), Control).Text = "CCMADMIN"
+                CType(Member(screen, "ctxtUser"), Control).Text = "CCMADMIN"
+                AnsweringYes(Sub() refresh.PerformClick())
+                Assert.Contains("Menu Rights Saved Successfully", AnsweringYes(Sub() CType(Member(screen, "cmdSave"), Button).PerformClick()))
+                Assert.Contains(ftp.Received, Function(f) f.StartsWith("rights"))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
 End Class
