@@ -277,4 +277,48 @@ Public Class AdminUtilitiesTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub WatermarkIsSavedAndShownAgainWhenTheScreenOpens()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmwatermark)(menu, "mnuwatermark")
+            Dim preview = CType(Member(screen, "PrintControl1"), DevExpress.XtraPrinting.Control.PrintControl)
+            ' The text the preview bar's Watermark button asks for.
+            preview.PrintingSystem.Watermark.Text = "H21 DRAFT"
+            Assert.Contains("Update Watermark image Successfully", AnsweringYes(Sub() CType(Member(screen, "cmdSaveWatermark"), DevExpress.XtraBars.BarItem).PerformClick()))
+            screen.Dispose()
+            CType(Member(menu, "mnuwatermark"), DevExpress.XtraBars.BarItem).Enabled = True
+            screen = Open(Of WindowsApplication1.frmwatermark)(menu, "mnuwatermark")
+            preview = CType(Member(screen, "PrintControl1"), DevExpress.XtraPrinting.Control.PrintControl)
+            Assert.Equal("H21 DRAFT", preview.PrintingSystem.Watermark.Text)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SetMenuLevelAsksForTheOperatorThenSavesTheOperatorsRights()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmMenuSec)(menu, "mnusetmenulevel")
+                Dim refresh = CType(Member(screen, "cmdRefresh"), Button)
+                Assert.Equal({"Please Select Operator..."}, AnsweringYes(Sub() refresh.PerformClick()))
+                CType(Member(screen, "ctxtOperator"), Control).Text = "CCMADMIN"
+                CType(Member(screen, "ctxtUser"), Control).Text = "CCMADMIN"
+                AnsweringYes(Sub() refresh.PerformClick())
+                Assert.Contains("Menu Rights Saved Successfully", AnsweringYes(Sub() CType(Member(screen, "cmdSave"), Button).PerformClick()))
+                Assert.Contains(ftp.Received, Function(f) f.StartsWith("rights"))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
 End Class
