@@ -10,7 +10,7 @@ Namespace Global.A
 End Namespace
 
 Namespace Global
-    Public NotInheritable Class StringTable
+    Public Class StringTable
         Public Shared Function GetString(ByVal n As Integer) As String
             Return Global.Resources.StringResources.ReadString(n)
         End Function
@@ -60,3 +60,9 @@ Namespace Global
         End Function
     End Module
 End Namespace
+
+' clsletter.4.vb imports the reader as WindowsApplication1.StringTable and calls GetString on its own: the same
+' readers, under the project's namespace.
+Public NotInheritable Class StringTable
+    Inherits Global.StringTable
+End Class

@@ -8,7 +8,6 @@ Imports System.Data
 
 Partial Public Class clsletter
     '' Declaring the Private variables with global scope Dataset,Datatable and Boolean, String variables
-    Public Property p_bRecordfound As Boolean
 #Region "DataFetch"
     Function Stock_ClmastModifyLet(ByVal p_cdpid As String, ByVal p_nMenuindex As Integer, ByVal p_cFilename As String, ByVal p_cOutputoption As String, ByVal p_cFromDate As String, ByVal p_cTodate As String, ByVal p_nEntireClient As Integer, ByVal p_cClientSelection As String, ByVal p_cClientFrom As String, ByVal p_cClientTo As String, ByVal p_cUdsstr As String, ByVal p_cUdscond As String, ByVal p_cReportcond As String, ByVal p_cLocalOutput As String, ByVal p_cServeroutput As String, ByVal p_cUserId As String, ByVal p_cUserPassword As String, ByVal p_cDatabaseString As String, ByVal P_filter As String) As System.Data.DataSet       ''data fetch of stockmodification updates
         Dim cCommand As String = ""

@@ -27,7 +27,6 @@ Partial Public Class clsletter
 #End Region
 
 #Region "Properties"
-    Public Property p_bRecordfound() As Boolean
 #End Region
 
 #Region "public Methods"

@@ -9,7 +9,6 @@ Imports Oracle.ManagedDataAccess.Client
 Partial Public Class frmRptAll
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Public Property pnMenuIndex As Object
 
     Private nChk_Report As Integer
     Private msave_filename As String

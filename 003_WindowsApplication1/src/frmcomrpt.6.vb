@@ -7,7 +7,6 @@ Partial Public Class frmcomrpt
 
     Private xMsg As String
     Private xRdtext As String
-    Public Property pnMenuIndex As Integer
 
 #Region "Procedure"
     Public Function datafill(ByRef data_name As Object, ByVal data_text As String, ByVal field_name As String, ByVal moreport As Object, ByVal moData As DataTable, Optional ByVal motype As String = " ")

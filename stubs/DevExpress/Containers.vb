@@ -308,6 +308,8 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A list box over a list or a data source.</summary>
     Public Class ListBoxControl
         Inherits ListBox
+        ''' <summary>How the item under the mouse is drawn; the stand-in draws it as ListBox does.</summary>
+        Public Property HighlightedItemStyle As HighlightStyle
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
         Public Property SortOrder As SortOrder
@@ -1400,4 +1402,20 @@ Namespace DevExpress.XtraLayout
 
     Public Class LayoutOptionsView
     End Class
+End Namespace
+
+Namespace DevExpress.XtraEditors
+    Public Enum HighlightStyle
+        [Default]
+        Standard
+        Skinned
+    End Enum
+End Namespace
+
+Namespace DevExpress.Export
+    Public Enum ClipboardMode
+        [Default]
+        PlainText
+        Formatted
+    End Enum
 End Namespace

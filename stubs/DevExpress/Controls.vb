@@ -180,6 +180,8 @@ Namespace DevExpress.XtraEditors
             e.Graphics.FillRectangle(SystemBrushes.ControlLight, 0, 0, Width, 19)
             TextRenderer.DrawText(e.Graphics, Text, font, New Point(4, 3), color)
         End Sub
+        ''' <summary>The frame the group is drawn with; the stand-in draws every style as its plain frame.</summary>
+        Public Property GroupStyle As Global.DevExpress.Utils.GroupStyle
     End Class
 
     ''' <summary>A push button.</summary>

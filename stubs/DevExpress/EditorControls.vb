@@ -285,6 +285,11 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class ComboBoxItemCollection
         Inherits System.Collections.ObjectModel.Collection(Of Object)
         Public Event CollectionChanged As EventHandler
+        ''' <summary>Adds an item and gives its index.</summary>
+        Public Shadows Function Add(item As Object) As Integer
+            MyBase.Add(item)
+            Return Count - 1
+        End Function
         Public Sub AddRange(values As Object())
             BeginUpdate()
             For Each v In values

@@ -207,6 +207,30 @@ Namespace DevExpress.XtraGrid
         End Sub
 
     End Class
+
+    ''' <summary>A panel that holds one grid, filling it.</summary>
+    Public Class GridSplitContainer
+        Inherits Panel
+        Implements ISupportInitialize
+        Private _grid As GridControl
+        Public Property Grid As GridControl
+            Get
+                Return _grid
+            End Get
+            Set(value As GridControl)
+                If _grid IsNot Nothing Then Controls.Remove(_grid)
+                _grid = value
+                If _grid IsNot Nothing Then
+                    _grid.Dock = DockStyle.Fill
+                    Controls.Add(_grid)
+                End If
+            End Set
+        End Property
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
 End Namespace
 
 Namespace DevExpress.XtraGrid.Columns
@@ -489,5 +513,105 @@ Namespace DevExpress.XtraGrid.Columns
             Clear()
             AddRange(infos)
         End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraGrid
+    Public Enum FormatConditionEnum
+        None
+        Equal
+        NotEqual
+        Between
+        NotBetween
+        Less
+        Greater
+        GreaterOrEqual
+        LessOrEqual
+        Expression
+    End Enum
+
+    ''' <summary>A format rule of a grid view: the appearance its rows or cells take when the condition holds.</summary>
+    Public Class StyleFormatCondition
+        Public Property Condition As FormatConditionEnum
+        Public Property Expression As String = ""
+        Public Property Column As Columns.GridColumn
+        Public Property ApplyToRow As Boolean
+        Public Property Value1 As Object
+        Public Property Value2 As Object
+        Public ReadOnly Property Appearance As New Global.DevExpress.Utils.AppearanceObject
+        ''' <summary>The view's conditions this one was added to.</summary>
+        Public Property Collection As StyleFormatConditionCollection
+    End Class
+
+    ''' <summary>A view's format conditions; a condition added to it knows its collection.</summary>
+    Public Class StyleFormatConditionCollection
+        Inherits List(Of Object)
+        Public Shadows Sub Add(item As Object)
+            MyBase.Add(item)
+            Dim c = TryCast(item, StyleFormatCondition)
+            If c IsNot Nothing Then c.Collection = Me
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraEditors.Design
+    ''' <summary>Edits an expression as text; OK gives the edited text in Expression.</summary>
+    Public Class ExpressionEditorForm
+        Inherits Form
+        Private ReadOnly _text As New TextBox With {.Multiline = True, .Dock = DockStyle.Fill}
+        Public Sub New(expression As String)
+            _text.Text = expression
+            Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Dock = DockStyle.Bottom}
+            Controls.Add(_text)
+            Controls.Add(ok)
+            AcceptButton = ok
+        End Sub
+        Public ReadOnly Property Expression As String
+            Get
+                Return _text.Text
+            End Get
+        End Property
+    End Class
+
+    Public Class ConditionExpressionEditorForm
+        Inherits ExpressionEditorForm
+        Public Sub New(condition As Global.DevExpress.XtraGrid.StyleFormatCondition, serviceProvider As Object)
+            MyBase.New(condition.Expression)
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.DXperience.Demos
+    ''' <summary>A property grid with the demos' switches for its description, categories and buttons.</summary>
+    Public Class XtraPropertyGrid
+        Inherits Panel
+        Public ReadOnly Property PropertyGrid As New PropertyGrid With {.Dock = DockStyle.Fill}
+        Public Sub New()
+            Controls.Add(PropertyGrid)
+        End Sub
+        Public Property ShowDescription As Boolean
+            Get
+                Return PropertyGrid.HelpVisible
+            End Get
+            Set(value As Boolean)
+                PropertyGrid.HelpVisible = value
+            End Set
+        End Property
+        Public Property ShowCategories As Boolean
+            Get
+                Return PropertyGrid.PropertySort <> PropertySort.Alphabetical
+            End Get
+            Set(value As Boolean)
+                PropertyGrid.PropertySort = If(value, PropertySort.Categorized, PropertySort.Alphabetical)
+            End Set
+        End Property
+        Public Property ShowButtons As Boolean
+            Get
+                Return PropertyGrid.ToolbarVisible
+            End Get
+            Set(value As Boolean)
+                PropertyGrid.ToolbarVisible = value
+            End Set
+        End Property
     End Class
 End Namespace

@@ -388,8 +388,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return Convert.ToString(column)
         End Function
 
-        ''' <summary>The value of a cell; columns without a data field keep the values set on them.</summary>
-        Public Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
+        ''' <summary>The value of a cell; columns without a data field keep the values set on them. Callers name the column
+        ''' by its field name or by the column (as DevExpress's two overloads), so a row handle of another integer type
+        ''' still finds one overload.</summary>
+        Private Function CellValue(rowHandle As Integer, column As Object) As Object
             Dim r = GetRow(rowHandle)
             If r Is Nothing Then Return Nothing
             Dim field = FieldOf(column)
@@ -403,11 +405,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
-            Return GetRowCellValue(rowHandle, CObj(fieldName))
+            Return CellValue(rowHandle, fieldName)
         End Function
 
         Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
-            Return GetRowCellValue(rowHandle, CObj(column))
+            Return CellValue(rowHandle, column)
         End Function
 
         Private Shared Function RowKey(r As Object) As Object
@@ -415,20 +417,20 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         Public Function GetFocusedRowCellValue(column As Object) As Object
-            Return GetRowCellValue(FocusedRowHandle, column)
+            Return CellValue(FocusedRowHandle, column)
         End Function
 
         Public Function GetFocusedRowCellValue(fieldName As String) As Object
-            Return GetRowCellValue(FocusedRowHandle, CObj(fieldName))
+            Return CellValue(FocusedRowHandle, fieldName)
         End Function
 
         Public Function GetFocusedRowCellValue(column As GridColumn) As Object
-            Return GetRowCellValue(FocusedRowHandle, CObj(column))
+            Return CellValue(FocusedRowHandle, column)
         End Function
 
         Public Function GetRowCellDisplayText(rowHandle As Integer, column As Object) As String
             Dim c = If(TryCast(column, GridColumn), Columns(Convert.ToString(column)))
-            Dim v = GetRowCellValue(rowHandle, column)
+            Dim v = CellValue(rowHandle, column)
             If c Is Nothing Then Return If(v Is Nothing OrElse TypeOf v Is DBNull, "", Convert.ToString(v))
             Return CellText(rowHandle, c, v)
         End Function
@@ -442,7 +444,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         Public Function GetFocusedValue() As Object
-            Return GetRowCellValue(FocusedRowHandle, CObj(FocusedColumn))
+            Return CellValue(FocusedRowHandle, FocusedColumn)
         End Function
 
         Public Property FocusedValue As Object
@@ -898,7 +900,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ColumnPanelRowHeight As Integer = -1
         Public Property CustomizationFormBounds As Rectangle
         Public ReadOnly Property GroupSummary As New GridColumnSummaryItemCollection
-        Public ReadOnly Property FormatConditions As New List(Of Object)
+        Public ReadOnly Property FormatConditions As New Global.DevExpress.XtraGrid.StyleFormatConditionCollection
         Public ReadOnly Property FormatRules As New List(Of Object)
         Public Event RowCellClick As RowCellClickEventHandler
         Public Event RowClick As RowClickEventHandler
@@ -1131,6 +1133,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             LayoutTable().WriteXml(path, XmlWriteMode.WriteSchema)
         End Sub
 
+        Public Sub SaveLayoutToXml(path As String, options As OptionsLayoutBase)
+            SaveLayoutToXml(path)
+        End Sub
+
         Private Function LayoutTable() As DataTable
             Dim t As New DataTable("Layout")
             t.Columns.Add("FieldName") : t.Columns.Add("VisibleIndex", GetType(Integer)) : t.Columns.Add("Width", GetType(Integer))
@@ -1166,7 +1172,22 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Public Property BestFitMaxRowCount As Integer = -1
+        ''' <summary>Raised by a column's filter dialog, a filter's display text and each row's filter test; the stand-in filters through its DataView's RowFilter and shows no filter dialog, so it raises none of them.</summary>
+        Public Event CustomFilterDialog As CustomFilterDialogEventHandler
+        Public Event CustomFilterDisplayText As Global.DevExpress.XtraEditors.Controls.ConvertEditValueEventHandler
+        Public Event CustomRowFilter As Global.DevExpress.XtraGrid.Views.Base.RowFilterEventHandler
     End Class
+
+    Public Class CustomFilterDialogEventArgs
+        Inherits EventArgs
+        Public Sub New(column As GridColumn)
+            Me.Column = column
+        End Sub
+        Public ReadOnly Property Column As GridColumn
+        Public Property Handled As Boolean
+    End Class
+
+    Public Delegate Sub CustomFilterDialogEventHandler(sender As Object, e As CustomFilterDialogEventArgs)
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Base

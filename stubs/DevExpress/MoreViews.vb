@@ -128,6 +128,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property Visible As Boolean = True
         Public Property Handled As Boolean
     End Class
+
+    Public Delegate Sub RowFilterEventHandler(sender As Object, e As RowFilterEventArgs)
 End Namespace
 
 Namespace DevExpress.XtraGrid.Columns

@@ -115,6 +115,30 @@ Namespace DevExpress.XtraPrinting
         End Property
     End Structure
 
+
+    ''' <summary>The printing system of a printed link: it keeps the page breaks inserted into the document.</summary>
+    Public Class PrintingSystemBase
+        Public ReadOnly Property PageBreaks As New List(Of Single)
+        Public Sub InsertPageBreak(position As Single)
+            PageBreaks.Add(position)
+        End Sub
+    End Class
+
+    ''' <summary>The surface an area of a link is drawn on, with its printing system.</summary>
+    Public Class BrickGraphics
+        Public Sub New(printingSystem As PrintingSystemBase)
+            Me.PrintingSystem = printingSystem
+        End Sub
+        Public ReadOnly Property PrintingSystem As PrintingSystemBase
+    End Class
+
+    Public Class CreateAreaEventArgs
+        Inherits EventArgs
+        Public Sub New(graph As BrickGraphics)
+            Me.Graph = graph
+        End Sub
+        Public ReadOnly Property Graph As BrickGraphics
+    End Class
     Public Class PdfExportOptions
         Public Property Compressed As Boolean = True
         Public Property ShowPrintDialogOnOpen As Boolean
@@ -325,4 +349,85 @@ Namespace DevExpress.Drawing.Printing
         A4 = 9
         Tabloid = 3
     End Enum
+End Namespace
+
+Namespace DevExpress.XtraPrinting
+    Public Enum BrickAlignment
+        None
+        Near
+        Center
+        Far
+    End Enum
+
+    Public Enum XlsxExportMode
+        SingleFile
+        SingleFilePageByPage
+        DifferentFiles
+    End Enum
+
+    Public Class XlsxExportOptions
+        Public Property ExportMode As XlsxExportMode
+    End Class
+
+    ''' <summary>The texts of a page header or footer.</summary>
+    Public Class PageArea
+        Public ReadOnly Property Content As New List(Of String)
+        Public Property LineAlignment As BrickAlignment
+    End Class
+
+    Public Class PageHeaderFooter
+        Public ReadOnly Property Header As New PageArea
+        Public ReadOnly Property Footer As New PageArea
+    End Class
+
+    ''' <summary>A printing system that holds the links of a document; it exports each link's grid.</summary>
+    Public Class PrintingSystem
+        Inherits PrintingSystemBase
+        Public ReadOnly Property Links As New List(Of PrintableComponentLink)
+        ''' <summary>Writes the grid of the first link to the file.</summary>
+        Public Sub ExportToXlsx(fileName As String, options As XlsxExportOptions)
+            For Each l In Links
+                Dim grid = TryCast(l.Component, Global.DevExpress.XtraGrid.GridControl)
+                If grid IsNot Nothing Then
+                    grid.ExportToXlsx(fileName)
+                    Return
+                End If
+            Next
+        End Sub
+    End Class
+
+    ''' <summary>Prints a component (a grid) as part of a printing system's document.</summary>
+    Public Class PrintableComponentLink
+        Public Sub New(printingSystem As PrintingSystem)
+            Me.PrintingSystem = printingSystem
+        End Sub
+        Public ReadOnly Property PrintingSystem As PrintingSystem
+        Public Property Component As Object
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraPrintingLinks
+    ''' <summary>Joins several links into one document of its printing system.</summary>
+    Public Class CompositeLink
+        Public Sub New(printingSystem As Global.DevExpress.XtraPrinting.PrintingSystem)
+            Me.PrintingSystem = printingSystem
+        End Sub
+        Public ReadOnly Property PrintingSystem As Global.DevExpress.XtraPrinting.PrintingSystem
+        Public ReadOnly Property PageHeaderFooter As New Global.DevExpress.XtraPrinting.PageHeaderFooter
+        Public ReadOnly Property Links As New LinkList(Me)
+        ''' <summary>The document is made from the links when it is exported.</summary>
+        Public Sub CreateDocument()
+        End Sub
+
+        Public Class LinkList
+            Private ReadOnly _owner As CompositeLink
+            Public Sub New(owner As CompositeLink)
+                _owner = owner
+            End Sub
+            Public Function Add(link As Global.DevExpress.XtraPrinting.PrintableComponentLink) As Integer
+                _owner.PrintingSystem.Links.Add(link)
+                Return _owner.PrintingSystem.Links.Count - 1
+            End Function
+        End Class
+    End Class
 End Namespace

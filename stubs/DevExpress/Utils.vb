@@ -822,3 +822,30 @@ Namespace DevExpress.Utils
         End Sub
     End Class
 End Namespace
+
+Namespace DevExpress.Utils.Behaviors
+    ''' <summary>Holds the behaviors attached to a form's controls; the forms attach none, so it is a plain component.</summary>
+    Public Class BehaviorManager
+        Inherits System.ComponentModel.Component
+        Implements System.ComponentModel.ISupportInitialize
+        Public Sub New()
+        End Sub
+        Public Sub New(container As System.ComponentModel.IContainer)
+            container?.Add(Me)
+        End Sub
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.Utils
+    Public Enum GroupStyle
+        [Default]
+        Title
+        Card
+        Light
+        Inherited
+    End Enum
+End Namespace
