@@ -542,11 +542,12 @@ Public Module ReportMembers
         Public Const C_MACTION_AFTER As String = "After: "
     End Class
 
-    ''' <summary>Connects to the program's platform: the signed-in connection; "00" when it is open.</summary>
+    ''' <summary>Connects to the program's platform, its database: "00" when the signed-in connection answers.</summary>
     Public NotInheritable Class GblCCMService
         Public Shared Function CCMInitconnection(ByVal p_cPort As String, ByVal p_cType As String, ByVal p_cPlatform As String) As String
-            If gConnectionOpen IsNot Nothing AndAlso gConnectionOpen.State = ConnectionState.Open Then Return "00~"
-            Return "01~Not connected"
+            Dim lcMsg As String = ""
+            ReportTable("select sysdate from dual", lcMsg)
+            Return If(lcMsg.StartsWith("99"), "00~", "01~" & lcMsg)
         End Function
     End Class
 

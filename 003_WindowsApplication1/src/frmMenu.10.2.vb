@@ -27,4 +27,28 @@ Partial Public Class frmMenu
         mnuldfamily.Enabled = False
     End Sub
 
+    Private Sub mnurptduplicatemobile_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptduplicatemobile.ItemClick
+        ' A new frmcomrpt is created on each click and the item is not disabled, so several copies
+        ' of this report can be open at once.
+        Dim lcCCMRpt As New frmcomrpt()
+        lcCCMRpt.MdiParent = Me
+        lcCCMRpt.pnMenuIndex = 24
+        lcCCMRpt.Show()
+    End Sub
+
+    Private Sub mnurptduplicateemail_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptduplicateemail.ItemClick
+        ' Same as the duplicate-mobile report: a fresh instance per click, with index 25.
+        Dim lcCCMRpt As New frmcomrpt()
+        lcCCMRpt.MdiParent = Me
+        lcCCMRpt.pnMenuIndex = 25
+        lcCCMRpt.Show()
+    End Sub
+
+    Private Sub mnuRptInventory_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptInventory.ItemClick
+        Dim lcCCMRpt As New frmRptAll()
+        lcCCMRpt.MdiParent = Me
+        lcCCMRpt.pnMenuIndex = 26
+        lcCCMRpt.Show()
+    End Sub
+
 End Class

@@ -102,32 +102,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnurptutipoa_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutipoa.ItemClick
-        Call MainformDisplay()
-        Dim lcfrm As New frmcomrpt
-        lcfrm.MdiParent = Me
-        ' Each click creates a new report form. pnMenuIndex selects which report it shows, and the
-        ' menu stays enabled so several can be open at once.
-        lcfrm.pnMenuIndex = 27
-        lcfrm.Show()
-    End Sub
-
-    Private Sub mnurptutisa_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutisa.ItemClick
-        Call MainformDisplay()
-        Dim lcfrm As New frmcomrpt
-        lcfrm.MdiParent = Me
-        lcfrm.pnMenuIndex = 28
-        lcfrm.Show()
-    End Sub
-
-    Private Sub mnuutirpt7_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt7.ItemClick
-
-        Dim lcfrm As New frmcomrpt
-        lcfrm.MdiParent = Me
-        lcfrm.pnMenuIndex = 19
-        lcfrm.Show()
-    End Sub
-
     Private Sub mnuIMPKRA_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIMPKRA.ItemClick
         Dim lcmenuname As String = "ImportKraResponce"
         Dim lcformName As String = ""
@@ -149,28 +123,11 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub mnurptkra_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptkra.ItemClick
-        Call MainformDisplay()
-        Dim lcfrm As New frmcomrpt
-        lcfrm.MdiParent = Me
-        lcfrm.pnMenuIndex = 29
-        lcfrm.Show()
-    End Sub
-
     Private Sub mnuldcompany_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldcompany.ItemClick
         Call MainformDisplay()
         FrmLDCompanyMaster.MdiParent = Me
         FrmLDCompanyMaster.Show()
         mnuldcompany.Enabled = False
-    End Sub
-
-    Private Sub mnurptageing_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptageing.ItemClick
-        Call MainformDisplay()
-        Dim lcfrm As New frmRptAll
-        lcfrm.MdiParent = Me
-        lcfrm.pnMenuIndex = 30
-        'pnmenuindex=30 ---ageing report
-        lcfrm.Show()
     End Sub
 
     Private Sub mnuBrokslabverify_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokslabverify.ItemClick

@@ -33,16 +33,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnurptutifatca_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutifatca.ItemClick
-        Call MainformDisplay()
-        ' A new report form is created per click, and this menu item is never disabled, so each
-        ' click opens another window.
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 31
-        frm.Show()
-    End Sub
-
     Private Sub ClientInfoforacchange_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ClientInfoforacchange.ItemClick
         pCalledFromQuickSearch = False
         ' These globals are set before FrmClientMaster_New is shown. The related menu entries are

@@ -17,6 +17,16 @@ Partial Public Class frmMenu
 #End Region
 
 #Region "Email functions"
+    Private Sub mnurptutifatca_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutifatca.ItemClick
+        Call MainformDisplay()
+        ' A new report form is created per click, and this menu item is never disabled, so each
+        ' click opens another window.
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 31
+        frm.Show()
+    End Sub
+
     Private Sub frmemail()
         Try
             If InvokeRequired Then

@@ -32,43 +32,6 @@ Partial Public Class frmMenu
         mnuUtiUserGroupMast.Enabled = False
     End Sub
 
-    Private Sub mnuUserlistReport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserlistReport.ItemClick
-        ' A new report form is created on each click and the menu item stays enabled, so several
-        ' copies can be open. pnMenuIndex selects the report.
-        Dim frm As New frmRptAll
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 36
-        frm.Show()
-    End Sub
-
-    Private Sub mnurptutiuserlogon_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutiuserlogon.ItemClick
-        Dim frm As New frmRptAll
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 34
-        frm.Show()
-    End Sub
-
-    Private Sub mnuRptUserGroupProfile_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUserGroupProfile.ItemClick
-        Dim frm As New frmRptAll
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 35
-        frm.Show()
-    End Sub
-
-    Private Sub mnuAuditUserlistReport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAuditUserlistReport.ItemClick
-        Dim frm As New frmRptAll
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 37
-        frm.Show()
-    End Sub
-
-    Private Sub mnuRptAuditUserGroupProfileR_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptAuditUserGroupProfileR.ItemClick
-        Dim frm As New frmRptAll
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 38
-        frm.Show()
-    End Sub
-
     Private Sub mnuutiGroupVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiGroupVerify.ItemClick
         MainformDisplay()
         ' One verification form class serves several modes. gcverifyoption must be set before Show
@@ -89,13 +52,6 @@ Partial Public Class frmMenu
         mnuutiUserlevelVerify.Enabled = False
     End Sub
 
-    Private Sub mnuUserOracleAudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserOracleAudit.ItemClick
-        Dim frm As New frmRptAll
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 39
-        frm.Show()
-    End Sub
-
     Private Sub mnuutiProfileVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiProfileVerify.ItemClick
         MainformDisplay()
         Dim frm As New frmutiusergroupverify
@@ -103,13 +59,6 @@ Partial Public Class frmMenu
         frm.gcverifyoption = "PROFILE"
         frm.Show()
         mnuutiUserlevelVerify.Enabled = False
-    End Sub
-
-    Private Sub mnuUserProfileAudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserProfileAudit.ItemClick
-        Dim frm As New frmRptAll
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 40
-        frm.Show()
     End Sub
 
     Private Sub mnuImpDalvezoXml_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoXml.ItemClick
@@ -151,13 +100,6 @@ Partial Public Class frmMenu
         mnuRgClResponse.Enabled = False
     End Sub
 
-    Private Sub mnurptactionaudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptactionaudit.ItemClick
-        Dim frm As New frmRptAll
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 41
-        frm.Show()
-    End Sub
-
     Private Sub mnuImpDalvezoSign_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoSign.ItemClick
         FrmDalvezoSignImport.MdiParent = Me
         FrmDalvezoSignImport.Show()
@@ -168,13 +110,6 @@ Partial Public Class frmMenu
         FrmDalvezoPCR.MdiParent = Me
         FrmDalvezoPCR.Show()
         mnuDalvezoPCR.Enabled = False
-    End Sub
-
-    Private Sub mnuInOutAudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptInOutAudit.ItemClick
-        Dim frm As New frmRptAll
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 42
-        frm.Show()
     End Sub
 
     Private Sub mnurptPCRModifyLet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptPCRModifyLet.ItemClick

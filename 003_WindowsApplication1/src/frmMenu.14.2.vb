@@ -22,6 +22,71 @@ Partial Public Class frmMenu
 
 #Region "Menu Control"
 
+    Private Sub mnuUserlistReport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserlistReport.ItemClick
+        ' A new report form is created on each click and the menu item stays enabled, so several
+        ' copies can be open. pnMenuIndex selects the report.
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 36
+        frm.Show()
+    End Sub
+
+    Private Sub mnurptutiuserlogon_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutiuserlogon.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 34
+        frm.Show()
+    End Sub
+
+    Private Sub mnuRptUserGroupProfile_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUserGroupProfile.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 35
+        frm.Show()
+    End Sub
+
+    Private Sub mnuAuditUserlistReport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAuditUserlistReport.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 37
+        frm.Show()
+    End Sub
+
+    Private Sub mnuRptAuditUserGroupProfileR_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptAuditUserGroupProfileR.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 38
+        frm.Show()
+    End Sub
+
+    Private Sub mnuUserOracleAudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserOracleAudit.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 39
+        frm.Show()
+    End Sub
+
+    Private Sub mnuUserProfileAudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserProfileAudit.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 40
+        frm.Show()
+    End Sub
+
+    Private Sub mnurptactionaudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptactionaudit.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 41
+        frm.Show()
+    End Sub
+
+    Private Sub mnuInOutAudit_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptInOutAudit.ItemClick
+        Dim frm As New frmRptAll
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 42
+        frm.Show()
+    End Sub
+
     Private Sub GetMenuDetails()
         Try
             Cursor.Current = Cursors.WaitCursor

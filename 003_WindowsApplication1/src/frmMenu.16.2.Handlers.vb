@@ -49,16 +49,6 @@ Partial Public Class frmMenu
         mnudpmodification.Enabled = False
     End Sub
 
-    Private Sub mnurptUCCExport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptUCCExport.ItemClick
-        ' This report uses frmcomrpt rather than frmRptAll. A new instance is built on each click,
-        ' so no item is disabled and several copies can be open together.
-        Dim lfrmObj As New frmcomrpt
-        MainformDisplay()
-        lfrmObj.MdiParent = Me
-        lfrmObj.pnMenuIndex = 46
-        lfrmObj.Show()
-    End Sub
-
     Private Sub mnudpclientimport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudpclientimport.ItemClick
         Dim lcMenuName As String = "DPCLIENTIMPORT"
         Dim lcSpecname As String = ""
@@ -146,16 +136,6 @@ Partial Public Class frmMenu
         frmNormalDeviceBrok.MdiParent = Me
         frmNormalDeviceBrok.Show()
         mnuNormalDeviceBrok.Enabled = False
-    End Sub
-
-    Private Sub mnurptTeleAuditor_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptTeleAuditor.ItemClick
-        ' Each click builds a fresh frmRptAll. pnMenuIndex is the only setting that differs
-        ' between these report items, and it is set before Show.
-        Dim lfrmObj As New frmRptAll
-        MainformDisplay()
-        lfrmObj.MdiParent = Me
-        lfrmObj.pnMenuIndex = 47
-        lfrmObj.Show()
     End Sub
 
     Private Sub mnuFatcaPoaGurImport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFatcaPoaGurImport.ItemClick
@@ -272,14 +252,6 @@ Partial Public Class frmMenu
         mnubulkuserdefinedimport.Enabled = False
     End Sub
 
-    Private Sub mnurptInwardDetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptInwardDetails.ItemClick
-        Dim lfrmObj As New frmRptAll
-        MainformDisplay()
-        lfrmObj.MdiParent = Me
-        lfrmObj.pnMenuIndex = 49
-        lfrmObj.Show()
-    End Sub
-
     Private Sub mnuTestEmailRecordsList_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTestEmailRecordsList.ItemClick
         Dim lcMenuName As String = "TestEmailRecordsList"
         Dim lcSpecname As String = "Test Email Records List"
@@ -320,14 +292,6 @@ Partial Public Class frmMenu
         frmBrokVariation.MdiParent = Me
         frmBrokVariation.Show()
         mnuBrokVariation.Enabled = False
-    End Sub
-
-    Private Sub mnurptFATCA_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptFATCA.ItemClick
-        Dim lfrmObj As New frmRptAll
-        MainformDisplay()
-        lfrmObj.MdiParent = Me
-        lfrmObj.pnMenuIndex = 48
-        lfrmObj.Show()
     End Sub
 
     Private Sub mnuPCRGroupMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPCRGroupMaster.ItemClick
@@ -395,22 +359,6 @@ Partial Public Class frmMenu
         mnuExpUtiNorkom.Enabled = False
     End Sub
 
-    Private Sub mnuCDDClientDetilsRpt_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDDClientDetilsRpt.ItemClick
-        Dim lfrmObj As New frmRptAll
-        MainformDisplay()
-        lfrmObj.MdiParent = Me
-        lfrmObj.pnMenuIndex = 51
-        lfrmObj.Show()
-    End Sub
-
-    Private Sub mnuCDDClientAuditRpt_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDDClientAuditRpt.ItemClick
-        Dim lfrmObj As New frmRptAll
-        MainformDisplay()
-        lfrmObj.MdiParent = Me
-        lfrmObj.pnMenuIndex = 52
-        lfrmObj.Show()
-    End Sub
-
     Private Sub mnuViewNSDLMultiDPRec_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuViewNSDLMultiDPRec.ItemClick
         MainformDisplay()
         frmShowMultiDPNSDL.MdiParent = Me
@@ -471,14 +419,6 @@ Partial Public Class frmMenu
         MainformDisplay()
         FrmMailMergeMaster.MdiParent = Me
         FrmMailMergeMaster.Show()
-    End Sub
-
-    Private Sub mnuRptutiCIP_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptutiCIP.ItemClick
-        Dim lfrmObj As New frmRptAll
-        MainformDisplay()
-        lfrmObj.MdiParent = Me
-        lfrmObj.pnMenuIndex = 53
-        lfrmObj.Show()
     End Sub
 
     Private Sub mnuUTISuspensionMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTISuspensionMaster.ItemClick

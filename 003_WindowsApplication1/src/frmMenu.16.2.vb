@@ -4,10 +4,28 @@ Imports LdSchil
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private Sub mnurptUCCExport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptUCCExport.ItemClick
+        ' This report uses frmcomrpt rather than frmRptAll. A new instance is built on each click,
+        ' so no item is disabled and several copies can be open together.
+        Dim lfrmObj As New frmcomrpt
+        MainformDisplay()
+        lfrmObj.MdiParent = Me
+        lfrmObj.pnMenuIndex = 46
+        lfrmObj.Show()
+    End Sub
+
     Private Sub mnuAccCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAccCategoryMaster.ItemClick
         frmAccCategoryMaster.MdiParent = Me
         frmAccCategoryMaster.Show()
         mnuAccCategoryMaster.Enabled = True
+    End Sub
+
+    Private Sub mnuRptutiCIP_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptutiCIP.ItemClick
+        Dim lfrmObj As New frmRptAll
+        MainformDisplay()
+        lfrmObj.MdiParent = Me
+        lfrmObj.pnMenuIndex = 53
+        lfrmObj.Show()
     End Sub
 
     Private Sub mnuBillCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBillCategoryMaster.ItemClick
@@ -24,11 +42,53 @@ Partial Public Class frmMenu
         mnuISICmaster.Enabled = True
     End Sub
 
+    Private Sub mnurptInwardDetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptInwardDetails.ItemClick
+        Dim lfrmObj As New frmRptAll
+        MainformDisplay()
+        lfrmObj.MdiParent = Me
+        lfrmObj.pnMenuIndex = 49
+        lfrmObj.Show()
+    End Sub
+
+    Private Sub mnurptFATCA_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptFATCA.ItemClick
+        Dim lfrmObj As New frmRptAll
+        MainformDisplay()
+        lfrmObj.MdiParent = Me
+        lfrmObj.pnMenuIndex = 48
+        lfrmObj.Show()
+    End Sub
+
+    Private Sub mnuCDDClientDetilsRpt_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDDClientDetilsRpt.ItemClick
+        Dim lfrmObj As New frmRptAll
+        MainformDisplay()
+        lfrmObj.MdiParent = Me
+        lfrmObj.pnMenuIndex = 51
+        lfrmObj.Show()
+    End Sub
+
+    Private Sub mnuCDDClientAuditRpt_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDDClientAuditRpt.ItemClick
+        Dim lfrmObj As New frmRptAll
+        MainformDisplay()
+        lfrmObj.MdiParent = Me
+        lfrmObj.pnMenuIndex = 52
+        lfrmObj.Show()
+    End Sub
+
     Private Sub mnuProfileMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuProfileMaster.ItemClick
         MainformDisplay()
         frmProfileMaster.MdiParent = Me
         frmProfileMaster.Show()
         mnuProfileMaster.Enabled = False
+    End Sub
+
+    Private Sub mnurptTeleAuditor_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptTeleAuditor.ItemClick
+        ' Each click builds a fresh frmRptAll. pnMenuIndex is the only setting that differs
+        ' between these report items, and it is set before Show.
+        Dim lfrmObj As New frmRptAll
+        MainformDisplay()
+        lfrmObj.MdiParent = Me
+        lfrmObj.pnMenuIndex = 47
+        lfrmObj.Show()
     End Sub
 
     Private Sub mnuRiskReasonMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRiskReasonMaster.ItemClick

@@ -66,19 +66,6 @@ Partial Public Class frmMenu
         mnuRecieptExport.Enabled = False
     End Sub
 
-    Private Sub mnuReEkycDataUpdateReport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuReEkycDataUpdateReport.ItemClick
-        ' Each click creates a new frmRptAll, so several report windows can be open at once. This
-        ' item is never disabled.
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        ' pnMenuIndex selects which report frmRptAll shows. Each report command in this file sets
-        ' its own value, from 57 to 64, before Show.
-        frmrptall.pnMenuIndex = 57
-        frmrptall.Show()
-
-    End Sub
-
     Private Sub mnuKRAstatusUpdate_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuKRAstatusUpdate.ItemClick
         Const cModule As String = "KRAstatusUpdate"
         Const cModule1 As String = ""
@@ -101,14 +88,6 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "UCC Mismatch Details"
         frmImpData.Show()
         mnuUCCmismatch.Enabled = False
-    End Sub
-
-    Private Sub mnurptckycmodify_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnurptckycmodify.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 58
-        frmrptall.Show()
     End Sub
 
     Private Sub mnuimpNSDLCorporateSign_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuimpNSDLCorporateSign.ItemClick
@@ -134,13 +113,6 @@ Partial Public Class frmMenu
         frmAutosmsmailsetting.MdiParent = Me
         frmAutosmsmailsetting.Show()
         mnuAutoSMSsetting.Enabled = False
-    End Sub
-
-    Private Sub mnurptautosmsemaillog_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnurptsmsemaillog.ItemClick
-        Dim frmrptall As New frmRptAll
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 59
-        frmrptall.Show()
     End Sub
 
     Private Sub mnuinstclmastnew_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuinstclmastnew.ItemClick
@@ -221,38 +193,6 @@ Partial Public Class frmMenu
         mnuNachImp.Enabled = False
     End Sub
 
-    Private Sub mnuDocumentDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDocumentDetails.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 60
-        frmrptall.Show()
-    End Sub
-
-    Private Sub mnurptClientBankDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnurptClientBankDetails.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 61
-        frmrptall.Show()
-    End Sub
-
-    Private Sub mnuRptBeneficiaryDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptBeneficiaryDetails.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 62
-        frmrptall.Show()
-    End Sub
-
-    Private Sub mnuRptStateChargesReport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptStateChargesReport.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 63
-        frmrptall.Show()
-    End Sub
-
     Private Sub mnuextrabrokexport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuextrabrokexport.ItemClick
         MainformDisplay()
         frmexpdata.MdiParent = Me
@@ -265,14 +205,6 @@ Partial Public Class frmMenu
         frmLDClientImport.MdiParent = Me
         frmLDClientImport.Show()
         mnuLdClientImport.Enabled = False
-    End Sub
-
-    Private Sub mnuRptPanVerifyDetail_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptPanVerifyDetail.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 64
-        frmrptall.Show()
     End Sub
 
     Private Sub mnuCommDetailsMod_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCommDetailsMod.ItemClick

@@ -16,6 +16,66 @@ Imports BarItem = DevExpress.XtraBars.BarItem
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private Sub mnuReEkycDataUpdateReport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuReEkycDataUpdateReport.ItemClick
+        ' Each click creates a new frmRptAll, so several report windows can be open at once. This
+        ' item is never disabled.
+        Dim frmrptall As New frmRptAll
+
+        frmrptall.MdiParent = Me
+        ' pnMenuIndex selects which report frmRptAll shows. Each report command in this file sets
+        ' its own value, from 57 to 64, before Show.
+        frmrptall.pnMenuIndex = 57
+        frmrptall.Show()
+
+    End Sub
+
+    Private Sub mnurptckycmodify_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnurptckycmodify.ItemClick
+        Dim frmrptall As New frmRptAll
+
+        frmrptall.MdiParent = Me
+        frmrptall.pnMenuIndex = 58
+        frmrptall.Show()
+    End Sub
+
+    Private Sub mnurptautosmsemaillog_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnurptsmsemaillog.ItemClick
+        Dim frmrptall As New frmRptAll
+        frmrptall.MdiParent = Me
+        frmrptall.pnMenuIndex = 59
+        frmrptall.Show()
+    End Sub
+
+    Private Sub mnuDocumentDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDocumentDetails.ItemClick
+        Dim frmrptall As New frmRptAll
+
+        frmrptall.MdiParent = Me
+        frmrptall.pnMenuIndex = 60
+        frmrptall.Show()
+    End Sub
+
+    Private Sub mnurptClientBankDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnurptClientBankDetails.ItemClick
+        Dim frmrptall As New frmRptAll
+
+        frmrptall.MdiParent = Me
+        frmrptall.pnMenuIndex = 61
+        frmrptall.Show()
+    End Sub
+
+    Private Sub mnuRptBeneficiaryDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptBeneficiaryDetails.ItemClick
+        Dim frmrptall As New frmRptAll
+
+        frmrptall.MdiParent = Me
+        frmrptall.pnMenuIndex = 62
+        frmrptall.Show()
+    End Sub
+
+    Private Sub mnuRptStateChargesReport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptStateChargesReport.ItemClick
+        Dim frmrptall As New frmRptAll
+
+        frmrptall.MdiParent = Me
+        frmrptall.pnMenuIndex = 63
+        frmrptall.Show()
+    End Sub
+
     Private Sub mnuUpdateLicense_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuUpdateLicense.ItemClick
         ' Only a Yes answer calls updateLic. Any other answer returns without calling it.
         If XtraMessageBox.Show("Do you want to Import License File", "ZENSATRO - License", MessageBoxButtons.YesNo) = DialogResult.Yes Then
@@ -23,6 +83,14 @@ Partial Public Class frmMenu
         Else
             Exit Sub
         End If
+    End Sub
+
+    Private Sub mnuRptPanVerifyDetail_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptPanVerifyDetail.ItemClick
+        Dim frmrptall As New frmRptAll
+
+        frmrptall.MdiParent = Me
+        frmrptall.pnMenuIndex = 64
+        frmrptall.Show()
     End Sub
 
 End Class

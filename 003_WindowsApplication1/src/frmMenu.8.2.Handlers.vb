@@ -72,33 +72,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnurptclient_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptclient.ItemClick
-
-        MainformDisplay()
-        ' Each click creates a new report form, so several can be open at once and this menu item
-        ' stays enabled.
-        Dim frmrept As New frmRptAll
-        frmrept.MdiParent = Me
-        frmrept.pnMenuIndex = 1
-        frmrept.Show()
-    End Sub
-
-    Private Sub mnurptverify_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptverify.ItemClick
-        MainformDisplay()
-        Dim frmrept As New frmRptAll
-        frmrept.MdiParent = Me
-        frmrept.pnMenuIndex = 2
-        frmrept.Show()
-    End Sub
-
-    Private Sub mnurptnverify_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptnverify.ItemClick
-        Dim frmrept As New frmRptAll
-        MainformDisplay()
-        frmrept.MdiParent = Me
-        frmrept.pnMenuIndex = 3
-        frmrept.Show()
-    End Sub
-
     Private Sub DisplayInfo_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles DisplayInfo.ItemClick
         Dim prole As String = "Displaysetting"
         Dim pchoice As String = ""
@@ -146,14 +119,6 @@ Partial Public Class frmMenu
         mnecommbrmaster.Enabled = False
     End Sub
 
-    Private Sub mnuutireport11_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport11.ItemClick
-        Dim frmscommon2 As New frmcomrpt
-        MainformDisplay()
-        frmscommon2.MdiParent = Me
-        frmscommon2.pnMenuIndex = 17
-        frmscommon2.Show()
-    End Sub
-
     Private Sub cdslpoa_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles cdslpoa.ItemClick
         MainformDisplay()
         frmMasterPOA.MdiParent = Me
@@ -199,13 +164,6 @@ Partial Public Class frmMenu
         FrmClientMaster_New.Show()
     End Sub
 
-    Private Sub mnuutireport1_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport1.ItemClick
-        Dim frmscommon20 As New frmcomrpt
-        frmscommon20.MdiParent = Me
-        frmscommon20.pnMenuIndex = 4
-        frmscommon20.Show()
-    End Sub
-
     Private Sub mnuScan_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuScan.ItemClick
         Dim prole As String = "ScanSignature"
         Dim pchoice As String = ""
@@ -241,21 +199,6 @@ Partial Public Class frmMenu
         frmClientfranking.MdiParent = Me
         frmClientfranking.Show()
         mnuReceiveFranking.Enabled = False
-    End Sub
-
-    Private Sub mnuutireport2_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport2.ItemClick
-        Dim frmscommon20 As New frmcomrpt
-        frmscommon20.MdiParent = Me
-        frmscommon20.pnMenuIndex = 5
-        frmscommon20.Show()
-    End Sub
-
-    Private Sub mnuidbiclientdetails_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbiclientdetails.ItemClick
-        ' This uses the default frmcomrpt instance, unlike the other utility reports, which create
-        ' a new form. A later click reuses the same window with the new pnMenuIndex.
-        frmcomrpt.MdiParent = Me
-        frmcomrpt.pnMenuIndex = 11
-        frmcomrpt.Show()
     End Sub
 
     Private Sub mnuEvlaliaWelcome_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEvlaliaWelcome.ItemClick

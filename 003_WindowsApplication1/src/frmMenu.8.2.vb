@@ -224,6 +224,14 @@ Partial Public Class frmMenu
     Private Sub mnuIDBIwelcome_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
     End Sub
 
+    Private Sub mnuidbiclientdetails_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbiclientdetails.ItemClick
+        ' This uses the default frmcomrpt instance, unlike the other utility reports, which create
+        ' a new form. A later click reuses the same window with the new pnMenuIndex.
+        frmcomrpt.MdiParent = Me
+        frmcomrpt.pnMenuIndex = 11
+        frmcomrpt.Show()
+    End Sub
+
     Private Sub mnulabel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulabel.ItemClick
         Dim prole As String = "Masterlabel"
         ' pchoice is passed to Checkrole; most callers here pass an empty string.
@@ -236,11 +244,46 @@ Partial Public Class frmMenu
         mnulabel.Enabled = False
     End Sub
 
+    Private Sub mnuutireport11_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport11.ItemClick
+        Dim frmscommon2 As New frmcomrpt
+        MainformDisplay()
+        frmscommon2.MdiParent = Me
+        frmscommon2.pnMenuIndex = 17
+        frmscommon2.Show()
+    End Sub
+
     Private Sub mnuproductmast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuproductmast.ItemClick
         MainformDisplay()
         FrmProductMaster.MdiParent = Me
         FrmProductMaster.Show()
         mnuproductmast.Enabled = False
+    End Sub
+
+    Private Sub mnurptclient_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptclient.ItemClick
+
+        MainformDisplay()
+        ' Each click creates a new report form, so several can be open at once and this menu item
+        ' stays enabled.
+        Dim frmrept As New frmRptAll
+        frmrept.MdiParent = Me
+        frmrept.pnMenuIndex = 1
+        frmrept.Show()
+    End Sub
+
+    Private Sub mnurptverify_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptverify.ItemClick
+        MainformDisplay()
+        Dim frmrept As New frmRptAll
+        frmrept.MdiParent = Me
+        frmrept.pnMenuIndex = 2
+        frmrept.Show()
+    End Sub
+
+    Private Sub mnurptnverify_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptnverify.ItemClick
+        Dim frmrept As New frmRptAll
+        MainformDisplay()
+        frmrept.MdiParent = Me
+        frmrept.pnMenuIndex = 3
+        frmrept.Show()
     End Sub
 
     Private Sub mnujrgschmmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnujrgschmmaster.ItemClick
@@ -249,6 +292,20 @@ Partial Public Class frmMenu
         frmVELNEDEXSchemeMaster.MdiParent = Me
         frmVELNEDEXSchemeMaster.Show()
         mnujrgschmmaster.Enabled = False
+    End Sub
+
+    Private Sub mnuutireport1_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport1.ItemClick
+        Dim frmscommon20 As New frmcomrpt
+        frmscommon20.MdiParent = Me
+        frmscommon20.pnMenuIndex = 4
+        frmscommon20.Show()
+    End Sub
+
+    Private Sub mnuutireport2_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport2.ItemClick
+        Dim frmscommon20 As New frmcomrpt
+        frmscommon20.MdiParent = Me
+        frmscommon20.pnMenuIndex = 5
+        frmscommon20.Show()
     End Sub
 
 End Class

@@ -12,6 +12,71 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private Sub mnuutireport3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport3.ItemClick
+        ' A new report form is created per click, so several report windows can be open together.
+        ' pnMenuIndex selects the report and is set before Show.
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 6
+        frm.Show()
+    End Sub
+
+    Private Sub mnuutireport4_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport4.ItemClick
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 20
+        frm.Show()
+    End Sub
+
+    Private Sub mnuutirpt12_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt12.ItemClick
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 7
+        frm.Show()
+    End Sub
+
+    Private Sub mnuutireport6_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport6.ItemClick
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 8
+        frm.Show()
+    End Sub
+
+    Private Sub mnuutirpt11_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt11.ItemClick
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 9
+        frm.Show()
+    End Sub
+
+    Private Sub mnuutirpt10_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt10.ItemClick
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 10
+        frm.Show()
+    End Sub
+
+    Private Sub mnuutirpt9_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt9.ItemClick
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 15
+        frm.Show()
+    End Sub
+
+    Private Sub mnuutirpt8_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt8.ItemClick
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 16
+        frm.Show()
+    End Sub
+
+    Private Sub mnuutireport13_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport13.ItemClick
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 18
+        frm.Show()
+    End Sub
+
     Sub SetMenu()
         Try
             Dim dt As DataTable

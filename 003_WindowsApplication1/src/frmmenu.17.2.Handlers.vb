@@ -244,18 +244,6 @@ Partial Public Class frmMenu
         mnuRemisierDetails.Enabled = False
     End Sub
 
-    Private Sub mnuRptUtiUIDAuth_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUtiUIDAuth.ItemClick
-        ' A new frmRptAll is created on each click, so the item is never disabled and several of
-        ' these reports can be open side by side.
-        Dim ofrm As New frmRptAll
-        MainformDisplay()
-        ofrm.MdiParent = Me
-        ' frmRptAll is shared by several report items; pnMenuIndex is the only value that tells
-        ' the instances apart. It is set before Show.
-        ofrm.pnMenuIndex = 54
-        ofrm.Show()
-    End Sub
-
     Private Sub mnuNomineeDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNomineeDetails.ItemClick
         Dim pnAction As String = "NOMINEEDETAILUPDATION"
         Dim pnReason As String = ""
@@ -386,15 +374,6 @@ Partial Public Class frmMenu
         frmComRptLet.Show()
     End Sub
 
-    Private Sub mnuRptuserLoginDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptuserLoginDetails.ItemClick
-        ' This report handler skips the MainformDisplay call that the other frmRptAll handlers
-        ' make.
-        Dim ofrm As New frmRptAll
-        ofrm.MdiParent = Me
-        ofrm.pnMenuIndex = 34
-        ofrm.Show()
-    End Sub
-
     Private Sub mnuBSEUCCExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBSEUCCExport.ItemClick
         MainformDisplay()
         frmexpdata.MdiParent = Me
@@ -495,15 +474,6 @@ Partial Public Class frmMenu
         frmexpdata.pcImpExpOption = "SSL Client Details Export"
         frmexpdata.Show()
         mnuSSLClientDetailsExport.Enabled = False
-    End Sub
-
-    Private Sub mnuRptUTIBankStatus_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUTIBankStatus.ItemClick
-        ' New report instance per click, like the other frmRptAll items.
-        Dim ofrm As New frmRptAll
-        MainformDisplay()
-        ofrm.MdiParent = Me
-        ofrm.pnMenuIndex = 56
-        ofrm.Show()
     End Sub
 
     Private Sub mnuImpUTIRelIDBankFile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpUTIRelIDBankFile.ItemClick

@@ -105,4 +105,46 @@ Public Class ReportsTests
             Assert.Contains(exported, Function(l) l.Contains("C0002") AndAlso l.Contains("BR01"))
         End Using
     End Sub
+    ''' <summary>The report items that open frmRptAll, with the report index each handler gives it.</summary>
+    Public Shared ReadOnly Property RptAllItems As TheoryData(Of String, Integer)
+        Get
+            Return New TheoryData(Of String, Integer) From {{"mnurptclient", 1}, {"mnurptverify", 2}, {"mnurptnverify", 3}, {"mnuutireport1", 4}, {"mnuUserlistReport", 36}, {"mnurptutiuserlogon", 34}}
+        End Get
+    End Property
+
+    <Theory, MemberData(NameOf(RptAllItems))>
+    Public Sub CommonReportOpensForItsMenuItem(item As String, index As Integer)
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, item)
+            Assert.Equal(index, CInt(screen.pnMenuIndex))
+            Assert.True(screen.Visible)
+        End Using
+    End Sub
+
+    Private Shared Function Texts(action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal Then shown.Add(f.Text & ": " & String.Join(" / ", f.GetType().GetFields(Hidden).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) Convert.ToString(x.GetValue(f))))) : f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub ClientReportShowsTheSeededClientsAndExportsThem()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, "mnurptclient")
+            Dim shown = LoginTests.Answering(Sub() Run(screen, "FrmRefresh"))
+            Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.True(grid.RowCount > 0, String.Join("|", shown))
+        End Using
+    End Sub
 End Class
