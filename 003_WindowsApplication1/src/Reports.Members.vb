@@ -61,9 +61,6 @@ Public Module ReportMembers
 #End Region
 
 #Region "Error reporting under the names the pieces use: each hands on to CatchOperations"
-    Public Sub ShowError(ByVal ex As Object, Optional ByVal frm As Object = Nothing)
-        CatchOperations(ex, frm)
-    End Sub
     Public Sub FaultText(ByVal ex As Object, Optional ByVal frm As Object = Nothing)
         CatchOperations(ex, frm)
     End Sub
@@ -83,9 +80,6 @@ Public Module ReportMembers
         CatchOperations(ex, frm)
     End Sub
     Public Sub ShowErr(ByVal ex As Object, Optional ByVal frm As Object = Nothing)
-        CatchOperations(ex, frm)
-    End Sub
-    Public Sub HandleException(ByVal ex As Object, Optional ByVal frm As Object = Nothing)
         CatchOperations(ex, frm)
     End Sub
 #End Region
@@ -440,7 +434,6 @@ Public Module ReportMembers
     Public gc_CUSTOMER_ACCOUNT_TYPE As String = "CUSTOMER_ACCOUNT_TYPE"
     Public gc_CUSTOMER_ACCOUNT_CLASS As String = "CUSTOMER_ACCOUNT_CLASS"
     Public UserGroup As String = ""
-    Public UserCode As String = ""
     Public SystemDbNames As String() = {""}
     Public ConnectToOracleENT As String = ""
     Public Random_Number As Single
@@ -464,9 +457,17 @@ Public Module ReportMembers
     Public ApexLicenseType As Object
     Public ApexLicenseNumber As String = ""
     Public ApexLicensedTo As String = ""
-    Public gconn As String = ""
-    Public gUser As String = ""
-    Public gPwd As String() = {""}
+    ''' <summary>The signed-in user and password under the names frmRptAll's style-format insert connects with.</summary>
+    Public ReadOnly Property gUser As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Public ReadOnly Property gPwd As String()
+        Get
+            Return {gcUserPass}
+        End Get
+    End Property
     Public gprogrammode As String = ""
     Public gREPORT_FILE_NAME As Single
     Public WorkingDirectory As String = ""
@@ -953,6 +954,12 @@ Partial Public Class frmRptAll
     Private p_bActiveForm As Boolean
     Private p_bOldRptRecord As Boolean
     Private toolbar As LDToolBar
+    ''' <summary>The data source its style-format insert connects to (the module's gConn is another screen's connection object).</summary>
+    Private ReadOnly Property gconn As String
+        Get
+            Return gcDataString(0)
+        End Get
+    End Property
 
     ''' <summary>The report chosen by the menu item, under the names ShowReport and the grid setup read it.</summary>
     Private ReadOnly Property intMenuIndex As Integer

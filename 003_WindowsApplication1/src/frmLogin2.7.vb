@@ -209,7 +209,7 @@ Partial Public Class frmLogin
                    & " TBLPARAMETER.CLOGINPASSWORD as CLOGINPASSWORD,TBLPARAMETER.NPORTNUMBER as NPORTNUMBER,TBLPARAMETER.NEXCLDDIGIT , TBLPARAMETER.NDEFAULTPOSCODE,TBLPARAMETER.CJVDETAILS, " _
                    & " TBLPARAMETER.CCONFIRMMOBILE,TBLPARAMETER.CMOBILEMANDATORY,TBLPARAMETER.CEMAILMANDATORY,TBLPARAMETER.CBROKSLABCHECKERMAKER,TBLPARAMETER.CREFLECTCOMMONBRCODE,TBLPARAMETER.CREFLECTBRANCHFAMILYINMF,CTRANSMITINLDBYFIRMNAME, " _
                    & " TBLPARAMETER.CSECURITYDISCLAIMER " _
-                   & " FROM TBLPARAMETER¥TBLPARAMETER "
+                   & " FROM TBLPARAMETER¥TBLPARAMETER"
             Al.Add(mcQuery)
 
             Dim lDsCCM As DataSet = LD_DataSet(Al, lcErrorMsg)
@@ -556,6 +556,7 @@ Partial Public Class frmLogin
 
                     Me.Close()
                     frmRelogin.Close()
+                    WaitForm.Instance.Visible = False
                     Return True
                 Else
                     If Val(lcprConnection) < 2.8 Then

@@ -9,45 +9,6 @@ Imports DevExpress.Utils
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuIpMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIpMaster.ItemClick
-        Dim lcmenuname As String = "LDCtclIPMaster"
-        Dim lcformName As String = ""
-
-        Dim lcview As Boolean
-
-        ' CheckRole decides by menu name whether the user may open this screen. On False nothing
-        ' is opened and the menu item stays enabled.
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            ' Naming the form class directly uses the VB default instance, so while it is open a
-            ' repeat click reaches the same form. Disabling the menu item afterwards keeps it from
-            ' being opened twice; this handler never re-enables it.
-            FrmLdIPMaster.MdiParent = Me
-            FrmLdIPMaster.Show()
-            mnuIpMaster.Enabled = False
-        End If
-    End Sub
-
-    Private Sub mnuctclbranchcode_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuctclbranchcode.ItemClick
-        Dim lcmenuname As String = "LDCtclBranchGroup"
-        Dim lcformName As String = ""
-
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            FrmLdCtclBranch.MdiParent = Me
-            FrmLdCtclBranch.Show()
-            mnuctclbranchcode.Enabled = False
-        End If
-    End Sub
-
     Private Sub mnuIpandBranchMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIpandBranchMaster.ItemClick
         Dim lcmenuname As String = "LDCtclIPBranch"
         Dim lcformName As String = ""
@@ -72,34 +33,11 @@ Partial Public Class frmMenu
         mnuexchangecreation.Enabled = False
     End Sub
 
-    Private Sub mnuAccountGroup_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAccountGroup.ItemClick
-        Call MainformDisplay()
-        frmLDAccGroupMaster.MdiParent = Me
-        frmLDAccGroupMaster.Show()
-        mnuAccountGroup.Enabled = False
-    End Sub
-
     Private Sub mnubooktypesetup_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubooktypesetup.ItemClick
         Call MainformDisplay()
         FrmLdBookTypeSetup.MdiParent = Me
         FrmLdBookTypeSetup.Show()
         mnubooktypesetup.Enabled = False
-    End Sub
-
-    Private Sub mnubranchctclmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubranchctclmaster.ItemClick
-        Dim lcmenuname As String = "LDBranchCtclLimit"
-        Dim lcformName As String = ""
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            FrmldBranchCtclLimit.MdiParent = Me
-            FrmldBranchCtclLimit.Show()
-            mnubranchctclmaster.Enabled = False
-        End If
     End Sub
 
     Private Sub mnuIMPKRA_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIMPKRA.ItemClick
@@ -364,29 +302,6 @@ Partial Public Class frmMenu
             mnuLDAutomateEmail.Enabled = False
         End If
 
-    End Sub
-
-    Private Sub mnuLDNarrationMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDNarrationMaster.ItemClick
-        Dim lcmenuname As String = "LdNarration"
-        Dim lcformName As String = "LD Narration"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            FrmLdNarrationmaster.MdiParent = Me
-            FrmLdNarrationmaster.Show()
-            mnuLDNarrationMaster.Enabled = False
-        End If
-    End Sub
-
-    Private Sub mnuldrelation_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldrelation.ItemClick
-        Call MainformDisplay()
-        frmLDRelationshipMaster.MdiParent = Me
-        frmLDRelationshipMaster.Show()
-        mnuldrelation.Enabled = False
     End Sub
 
 End Class

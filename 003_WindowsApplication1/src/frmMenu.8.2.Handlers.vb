@@ -84,13 +84,6 @@ Partial Public Class frmMenu
         DisplayInfo.Enabled = False
     End Sub
 
-    Private Sub mnUser_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnUser.ItemClick
-        MainformDisplay()
-        frmUser.MdiParent = Me
-        frmUser.Show()
-        mnUser.Enabled = False
-    End Sub
-
     Private Sub mnuInitBatch_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInitBatch.ItemClick
         Dim prole As String = "Reinitbatch"
         Dim pchoice As String = ""
@@ -109,14 +102,6 @@ Partial Public Class frmMenu
         frmMenuSec.MdiParent = Me
         frmMenuSec.Show()
         mnusetmenulevel.Enabled = False
-    End Sub
-
-    Private Sub mnecommbrmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnecommbrmaster.ItemClick
-
-        MainformDisplay()
-        frmCommonBranchmaster.MdiParent = Me
-        frmCommonBranchmaster.Show()
-        mnecommbrmaster.Enabled = False
     End Sub
 
     Private Sub cdslpoa_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles cdslpoa.ItemClick

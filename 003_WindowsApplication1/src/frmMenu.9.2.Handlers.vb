@@ -12,17 +12,6 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnujrgJVTransfer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnujrgJVTransfer.ItemClick
-
-        ' These screens use the shared default form instance. The menu item is disabled after
-        ' Show, so the same instance is not shown again while it is open.
-        MainformDisplay()
-        frmLDJVTransfer.MdiParent = Me
-        frmLDJVTransfer.Show()
-        mnujrgJVTransfer.Enabled = False
-
-    End Sub
-
     Private Sub mnuEditClCode_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEditClCode.ItemClick
         Dim lsrolle As String = "EDITCLIENTCODE"
         Dim lsmenu As String = "Edit Client Code"
@@ -46,21 +35,6 @@ Partial Public Class frmMenu
         lfrm.Show()
     End Sub
 
-    Private Sub mnuErrorLog_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuErrorLog.ItemClick
-        Dim lsrole As String = "ErrorLog"
-        Dim lsmenu As String = ""
-        Dim llret As Boolean
-        ' An empty menu caption is passed here.
-        llret = Checkrole(lsrole, lsmenu)
-        If llret = False Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        frmErrorLog.MdiParent = Me
-        frmErrorLog.Show()
-        mnuErrorLog.Enabled = False
-    End Sub
-
     Private Sub mnuFormtrackerfordispatch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerfordispatch.ItemClick
 
         MainformDisplay()
@@ -75,14 +49,6 @@ Partial Public Class frmMenu
         frmFormTrackerReceived.MdiParent = Me
         frmFormTrackerReceived.Show()
         mnuFormtrackerforreceipt.Enabled = False
-    End Sub
-
-    Private Sub mnuhelpupdates_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuhelpupdates.ItemClick
-
-        ' This item is not disabled, so a repeated click calls Show on the same instance again.
-        MainformDisplay()
-        frmreleasenote.MdiParent = Me
-        frmreleasenote.Show()
     End Sub
 
     Private Sub mnuldrefmast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldrefmast.ItemClick
@@ -142,15 +108,6 @@ Partial Public Class frmMenu
         mnuclscripbrok.Enabled = False
     End Sub
 
-    Private Sub mnuConScripBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuConScripBrok.ItemClick
-        MainformDisplay()
-        ' Only the slab-verify flag is cleared here; mbCalledFromClient keeps its current value.
-        mbCalledFrombrokslabverify = False
-        frmDisplayConScripBrok.MdiParent = Me
-        frmDisplayConScripBrok.Show()
-        mnuConScripBrok.Enabled = False
-    End Sub
-
     Private Sub mnuldBankModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBankModification.ItemClick
         MainformDisplay()
         frmBankDetailMaster.MdiParent = Me
@@ -177,45 +134,11 @@ Partial Public Class frmMenu
         mnuCDSLCharges.Enabled = False
     End Sub
 
-    Private Sub mnuldregion_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldregion.ItemClick
-        MainformDisplay()
-
-        frmLDRegionmaster.MdiParent = Me
-        frmLDRegionmaster.Show()
-        mnuldregion.Enabled = False
-    End Sub
-
-    Private Sub mnuldteamleader_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldteamleader.ItemClick
-
-        MainformDisplay()
-        frmLdTeamleader.MdiParent = Me
-        frmLdTeamleader.Show()
-        mnuldteamleader.Enabled = False
-    End Sub
-
     Private Sub mnulddealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddealer.ItemClick
         MainformDisplay()
         frmLDDealermaster.MdiParent = Me
         frmLDDealermaster.Show()
         mnulddealer.Enabled = False
-    End Sub
-
-    Private Sub mnuldbankmaster_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbankmaster.ItemClick
-
-        MainformDisplay()
-        frmLDBankMaster.MdiParent = Me
-        frmLDBankMaster.Show()
-        mnuldbankmaster.Enabled = False
-
-    End Sub
-
-    Private Sub mnuldbranchmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbranchmaster.ItemClick
-        MainformDisplay()
-
-        frmLDBranchmaster.MdiParent = Me
-        frmLDBranchmaster.Show()
-        mnuldbranchmaster.Enabled = False
-
     End Sub
 
     Private Sub mnuwatermark_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuwatermark.ItemClick

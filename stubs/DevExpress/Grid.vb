@@ -231,6 +231,14 @@ Namespace DevExpress.XtraGrid
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
     End Class
+
+    ''' <summary>What a column sorts by: its values or the text it shows.</summary>
+    Public Enum ColumnSortMode
+        [Default] = 0
+        Value = 1
+        DisplayText = 2
+        Custom = 3
+    End Enum
 End Namespace
 
 Namespace DevExpress.XtraGrid.Columns
@@ -613,5 +621,13 @@ Namespace DevExpress.DXperience.Demos
                 PropertyGrid.ToolbarVisible = value
             End Set
         End Property
+
+    End Class
+End Namespace
+
+Namespace DevExpress.Data.Linq
+    ''' <summary>A data source that a designer places on a form and the code leaves unbound: a plain component.</summary>
+    Public Class LinqInstantFeedbackSource
+        Inherits System.ComponentModel.Component
     End Class
 End Namespace

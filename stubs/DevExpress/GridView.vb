@@ -388,10 +388,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return Convert.ToString(column)
         End Function
 
-        ''' <summary>The value of a cell; columns without a data field keep the values set on them. Callers name the column
-        ''' by its field name or by the column (as DevExpress's two overloads), so a row handle of another integer type
-        ''' still finds one overload.</summary>
-        Private Function CellValue(rowHandle As Integer, column As Object) As Object
+        ''' <summary>The value of a cell; columns without a data field keep the values set on them.</summary>
+        Public Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
             Dim r = GetRow(rowHandle)
             If r Is Nothing Then Return Nothing
             Dim field = FieldOf(column)
@@ -404,12 +402,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return Nothing
         End Function
 
-        Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
-            Return CellValue(rowHandle, fieldName)
-        End Function
-
         Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
-            Return CellValue(rowHandle, column)
+            Return GetRowCellValue(rowHandle, CObj(column))
         End Function
 
         Private Shared Function RowKey(r As Object) As Object
@@ -417,20 +411,20 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         Public Function GetFocusedRowCellValue(column As Object) As Object
-            Return CellValue(FocusedRowHandle, column)
+            Return GetRowCellValue(FocusedRowHandle, column)
         End Function
 
         Public Function GetFocusedRowCellValue(fieldName As String) As Object
-            Return CellValue(FocusedRowHandle, fieldName)
+            Return GetRowCellValue(FocusedRowHandle, CObj(fieldName))
         End Function
 
         Public Function GetFocusedRowCellValue(column As GridColumn) As Object
-            Return CellValue(FocusedRowHandle, column)
+            Return GetRowCellValue(FocusedRowHandle, CObj(column))
         End Function
 
         Public Function GetRowCellDisplayText(rowHandle As Integer, column As Object) As String
             Dim c = If(TryCast(column, GridColumn), Columns(Convert.ToString(column)))
-            Dim v = CellValue(rowHandle, column)
+            Dim v = GetRowCellValue(rowHandle, column)
             If c Is Nothing Then Return If(v Is Nothing OrElse TypeOf v Is DBNull, "", Convert.ToString(v))
             Return CellText(rowHandle, c, v)
         End Function
@@ -444,7 +438,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         Public Function GetFocusedValue() As Object
-            Return CellValue(FocusedRowHandle, FocusedColumn)
+            Return GetRowCellValue(FocusedRowHandle, CObj(FocusedColumn))
         End Function
 
         Public Property FocusedValue As Object
@@ -1172,6 +1166,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Public Property BestFitMaxRowCount As Integer = -1
+        Public Property ScrollStyle As ScrollStyleFlags
         ''' <summary>Raised by a column's filter dialog, a filter's display text and each row's filter test; the stand-in filters through its DataView's RowFilter and shows no filter dialog, so it raises none of them.</summary>
         Public Event CustomFilterDialog As CustomFilterDialogEventHandler
         Public Event CustomFilterDisplayText As Global.DevExpress.XtraEditors.Controls.ConvertEditValueEventHandler
@@ -1188,6 +1183,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Class
 
     Public Delegate Sub CustomFilterDialogEventHandler(sender As Object, e As CustomFilterDialogEventArgs)
+
+    ''' <summary>How a grid view scrolls while its scroll bar is dragged.</summary>
+    <Flags>
+    Public Enum ScrollStyleFlags
+        None = 0
+        LiveVertScroll = 1
+        LiveHorzScroll = 2
+    End Enum
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Base

@@ -429,6 +429,9 @@ Namespace DevExpress.XtraTreeList.Nodes
 
         Public Sub SetValue(column As Object, value As Object)
             Values(Owner.FieldOf(column)) = value
+            ' a node made from a bound row writes the value back into that row
+            Dim bound = TryCast(Row, DataRowView)
+            If bound IsNot Nothing AndAlso bound.Row.Table.Columns.Contains(Owner.FieldOf(column)) Then bound(Owner.FieldOf(column)) = value
             Owner.ShowText(Me)
         End Sub
 
@@ -471,6 +474,9 @@ Namespace DevExpress.XtraTreeList.Nodes
         Public Sub ExpandAll()
             View.ExpandAll()
         End Sub
+
+        ' the data source's row the node shows (DataSource), Nothing for an appended node
+        Friend Row As Object
     End Class
 
     Public Class TreeListNodes
@@ -571,6 +577,12 @@ Namespace DevExpress.XtraTreeList
 
     Public Delegate Sub FocusedNodeChangedEventHandler(sender As Object, e As FocusedNodeChangedEventArgs)
 
+    Public Enum DefaultNodeCheckBoxStyle
+        [Default]
+        Check
+        Radio
+    End Enum
+
     Public Class TreeListOptionsView
         Friend Owner As TreeList
         Private _checks As Boolean
@@ -584,11 +596,14 @@ Namespace DevExpress.XtraTreeList
                 If Owner IsNot Nothing Then Owner.CheckBoxes = value
             End Set
         End Property
+        Public Property CheckBoxStyle As DefaultNodeCheckBoxStyle
     End Class
 
     Public Class TreeListOptionsBehavior
         Public Property Editable As Boolean = True
         Public Property [ReadOnly] As Boolean
+        Public Property AllowIncrementalSearch As Boolean
+        Public Property EnableFiltering As Boolean
     End Class
 
     ''' <summary>A tree of rows on a TreeView: appended nodes, or a table arranged by KeyFieldName/ParentFieldName.</summary>
@@ -698,7 +713,7 @@ Namespace DevExpress.XtraTreeList
                     Dim byKey As New Dictionary(Of String, Nodes.TreeListNode)
                     Dim made As New List(Of Tuple(Of Nodes.TreeListNode, Object))
                     For Each r In rows
-                        Dim n As New Nodes.TreeListNode(Me)
+                        Dim n As New Nodes.TreeListNode(Me) With {.Row = r}
                         If typed IsNot Nothing Then
                             For Each p As PropertyDescriptor In typed.GetItemProperties(Nothing)
                                 n.Values(p.Name) = p.GetValue(r)
@@ -758,6 +773,12 @@ Namespace DevExpress.XtraTreeList
         Public Function GetAllCheckedNodes() As List(Of Nodes.TreeListNode)
             Return AllNodes().Where(Function(n) n.Checked).ToList()
         End Function
+        Public Property FocusedColumn As Columns.TreeListColumn
+        Public Property TreeLevelWidth As Integer
+        Public Property MinWidth As Integer
+        ' the nodes keep their order: sorting ends with nothing to redo
+        Public Sub EndSort()
+        End Sub
     End Class
 End Namespace
 

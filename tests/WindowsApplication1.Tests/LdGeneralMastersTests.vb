@@ -30,6 +30,13 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuldDepositoryMast", "frmLDDepositoryMaster")>
     <InlineData("mnuldfamily", "frmLDfamilymaster")>
     <InlineData("mnuTradingMemberDetails", "FrmLdTradingMemberMaster")>
+    <InlineData("mnuldregion", "frmLDRegionmaster")>
+    <InlineData("mnuLDNarrationMaster", "FrmLdNarrationmaster")>
+    <InlineData("mnujrgJVTransfer", "frmLDJVTransfer")>
+    <InlineData("mnuAccountGroup", "frmLDAccGroupMaster")>
+    <InlineData("mnuldproduct", "frmLdProductmaster")>
+    <InlineData("mnuldteamleader", "frmLdTeamleader")>
+    <InlineData("mnuldbankmaster", "frmLDBankMaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Try
