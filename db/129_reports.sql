@@ -27,6 +27,53 @@ INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfamilyco
 (1, 'BR02', 'F001'),
 (2, 'BR01', 'F002');
 
+-- The common report (frmRptAll's Refresh, clsReport.ComRpt1): transmitted, verified and not verified clients with
+-- their account type, PAN, documents, branch and bank details.
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS naccounttype numeric,
+    ADD COLUMN IF NOT EXISTS cclientstatus varchar(1), ADD COLUMN IF NOT EXISTS dtransmitdate date,
+    ADD COLUMN IF NOT EXISTS dfirsttransmitdate date, ADD COLUMN IF NOT EXISTS ctransmittedby varchar(4000),
+    ADD COLUMN IF NOT EXISTS dverifydate date, ADD COLUMN IF NOT EXISTS cmaker varchar(4000),
+    ADD COLUMN IF NOT EXISTS cchecker varchar(4000);
+ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cowncode varchar(4000), ADD COLUMN IF NOT EXISTS cdealercode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cterminalid varchar(4000), ADD COLUMN IF NOT EXISTS crocode varchar(4000),
+    ADD COLUMN IF NOT EXISTS czocode varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblcldetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblcldetails ADD COLUMN IF NOT EXISTS cpannumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cmobilenumber varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblaccounttype (naccounttype integer);
+ALTER TABLE zensatro.tblaccounttype ADD COLUMN IF NOT EXISTS caccountdesc varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblcdslcldetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblcdslcldetails ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfamilycode varchar(4000), ADD COLUMN IF NOT EXISTS cclientboid varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblnsdlcldetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfamilycode varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblclientinward (cclientcode varchar(4000));
+ALTER TABLE zensatro.tblclientinward ADD COLUMN IF NOT EXISTS cdoctype numeric;
+CREATE TABLE IF NOT EXISTS zensatro.tblcmdocument (ndocumentid numeric);
+ALTER TABLE zensatro.tblcmdocument ADD COLUMN IF NOT EXISTS cdocumentdesc varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblldclchqprdet (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldclchqprdet ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblldcldpbank (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldcldpbank ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000), ADD COLUMN IF NOT EXISTS cfamilycode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbankname varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblcmcldocimages (ncommonclientnumber numeric);
+
+UPDATE zensatro.tblclmast SET naccounttype = 1, cclientstatus = 'T', dtransmitdate = current_date,
+    dfirsttransmitdate = current_date, ctransmittedby = 'CCMADMIN', cmaker = 'CCMADMIN'
+ WHERE cclientcode IN ('C0001', 'C0002');
+UPDATE zensatro.tblldcldetails SET cfirmnumber = 'F01', crocode = 'RO1', czocode = 'ZO1';
+INSERT INTO zensatro.tblaccounttype (naccounttype, caccountdesc) VALUES (1, 'LD ACCOUNT');
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber, cmobilenumber) VALUES
+(1, 'ABCPR1234K', '9800000001'), (2, 'ABCPD5678L', '9800000002');
+INSERT INTO zensatro.tblcmdocument (ndocumentid, cdocumentdesc) VALUES (2, 'PAN CARD');
+INSERT INTO zensatro.tblclientinward (cclientcode, cdoctype) VALUES ('C0002', 2);
+INSERT INTO zensatro.tblldclchqprdet (ncommonclientnumber, cfirmnumber) VALUES (1, 'F01'), (2, 'F01');
+INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cfamilycode, cbankname) VALUES
+(1, 'F01', 'BR02', 'F001', 'STATE BANK'), (2, 'F01', 'BR01', 'F002', 'CANARA BANK');
+
 -- ActionAudit.RegisterAction (the screens' toolbar actions): one row per action of the logged-in user.
 CREATE OR REPLACE PROCEDURE zensatro.sp_actionauditdetail(OUT oresult varchar, IN icoptionname varchar,
     IN iceventname varchar, IN icmenuname varchar, IN icversionno varchar)

@@ -108,43 +108,48 @@ Public Class ReportsTests
     ''' <summary>The report items that open frmRptAll, with the report index each handler gives it.</summary>
     Public Shared ReadOnly Property RptAllItems As TheoryData(Of String, Integer)
         Get
-            Return New TheoryData(Of String, Integer) From {{"mnurptclient", 1}, {"mnurptverify", 2}, {"mnurptnverify", 3}, {"mnuutireport1", 4}, {"mnuUserlistReport", 36}, {"mnurptutiuserlogon", 34}}
+            Return New TheoryData(Of String, Integer) From {{"mnurptclient", 1}, {"mnurptverify", 2}, {"mnurptnverify", 3}, {"mnuRptInventory", 26}, {"mnuUserlistReport", 36}, {"mnurptutiuserlogon", 34}}
         End Get
     End Property
+
+    ''' <summary>Clicks a report item that opens frmRptAll and gives the screen. Its load reads an image name from each of
+    ''' its toolbar's items, which DevExpress's items do not have, so it shows the program's error message once
+    ''' (README, report screens).</summary>
+    Private Shared Function OpenRptAll(menu As WindowsApplication1.frmMenu, item As String) As WindowsApplication1.frmRptAll
+        Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
+        Application.DoEvents()
+        Assert.Equal({"ZENSATRO -  Application Error"}, shown)
+        Return menu.MdiChildren.OfType(Of WindowsApplication1.frmRptAll)().Last()
+    End Function
 
     <Theory, MemberData(NameOf(RptAllItems))>
     Public Sub CommonReportOpensForItsMenuItem(item As String, index As Integer)
         Using menu = LoggedInMenu()
-            Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, item)
+            Dim screen = OpenRptAll(menu, item)
             Assert.Equal(index, CInt(screen.pnMenuIndex))
             Assert.True(screen.Visible)
         End Using
     End Sub
 
-    Private Shared Function Texts(action As Action) As List(Of String)
-        Dim shown As New List(Of String)
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal Then shown.Add(f.Text & ": " & String.Join(" / ", f.GetType().GetFields(Hidden).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) Convert.ToString(x.GetValue(f))))) : f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Stop()
-        End Try
-        Return shown
-    End Function
-
     <Fact>
-    Public Sub ClientReportShowsTheSeededClientsAndExportsThem()
+    Public Sub ClientReportShowsTheTransmittedClientsAndExportsThem()
         Using menu = LoggedInMenu()
-            Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, "mnurptclient")
-            Dim shown = LoginTests.Answering(Sub() Run(screen, "FrmRefresh"))
+            Dim screen = OpenRptAll(menu, "mnurptclient")
+            CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
+            CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
+            ' Refresh shows the menu item's report (clsReport.ComRpt1, the transmitted clients) on the grid.
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmRefresh")))
             Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
-            Assert.True(grid.RowCount > 0, String.Join("|", shown))
+            Assert.Equal(2, grid.RowCount)
+            Assert.Equal("C0001", grid.GetRowCellValue(0, "CLIENTCODE"))
+            Assert.Equal("ABCPD5678L", grid.GetRowCellValue(1, "PANNUMBER"))
+            ' Export writes the grid's rows for a spreadsheet (frmExcelsheet), named after the screen.
+            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), screen.Text.Replace(" ", "") & ".csv")
+            IO.File.Delete(file)
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmExceldata")))
+            Dim lines = IO.File.ReadAllLines(file)
+            Assert.Contains("CLIENTCODE", lines(0))
+            Assert.Contains(lines, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI"))
         End Using
     End Sub
 End Class
