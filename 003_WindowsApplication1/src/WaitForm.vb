@@ -47,4 +47,12 @@ Public Class WaitForm
             End If
         End Set
     End Property
+
+    ''' <summary>The report screens' form of the same call: RunMessage(caption) = True shows the window with the caption,
+    ''' = False closes it.</summary>
+    Public WriteOnly Property RunMessage(ByVal pCaption As Object) As Boolean
+        Set(ByVal value As Boolean)
+            Instance(pCaption) = value
+        End Set
+    End Property
 End Class

@@ -112,20 +112,20 @@ Public Class ReportsTests
         End Get
     End Property
 
-    ''' <summary>Clicks a report item that opens frmRptAll and gives the screen. Its load reads an image name from each of
-    ''' its toolbar's items, which DevExpress's items do not have, so it shows the program's error message once
-    ''' (README, report screens).</summary>
-    Private Shared Function OpenRptAll(menu As WindowsApplication1.frmMenu, item As String) As WindowsApplication1.frmRptAll
+    ''' <summary>Clicks a report item and gives the screen it opened. frmRptAll's load reads an image name from each of its
+    ''' toolbar's items, which DevExpress's items do not have, and frmcomrpt's constructor names its output lookup's
+    ''' columns from the hidden string table, so each shows the program's error message once (README, report screens).</summary>
+    Private Shared Function OpenReport(Of T As Form)(menu As WindowsApplication1.frmMenu, item As String) As T
         Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
         Application.DoEvents()
         Assert.Equal({"ZENSATRO -  Application Error"}, shown)
-        Return menu.MdiChildren.OfType(Of WindowsApplication1.frmRptAll)().Last()
+        Return menu.MdiChildren.OfType(Of T)().Last()
     End Function
 
     <Theory, MemberData(NameOf(RptAllItems))>
     Public Sub CommonReportOpensForItsMenuItem(item As String, index As Integer)
         Using menu = LoggedInMenu()
-            Dim screen = OpenRptAll(menu, item)
+            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
             Assert.Equal(index, CInt(screen.pnMenuIndex))
             Assert.True(screen.Visible)
         End Using
@@ -134,7 +134,7 @@ Public Class ReportsTests
     <Fact>
     Public Sub ClientReportShowsTheTransmittedClientsAndExportsThem()
         Using menu = LoggedInMenu()
-            Dim screen = OpenRptAll(menu, "mnurptclient")
+            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, "mnurptclient")
             CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
             CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
             ' Refresh shows the menu item's report (clsReport.ComRpt1, the transmitted clients) on the grid.
@@ -150,6 +150,33 @@ Public Class ReportsTests
             Dim lines = IO.File.ReadAllLines(file)
             Assert.Contains("CLIENTCODE", lines(0))
             Assert.Contains(lines, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI"))
+        End Using
+    End Sub
+
+    ''' <summary>The report items that open frmcomrpt, with the report index each handler gives it.</summary>
+    Public Shared ReadOnly Property ComRptItems As TheoryData(Of String, Integer)
+        Get
+            Return New TheoryData(Of String, Integer) From {{"mnuutireport1", 4}, {"mnuutireport2", 5}, {"mnuutireport3", 6}, {"mnuutireport4", 20}, {"mnurptduplicatemobile", 24}, {"mnurptduplicateemail", 25}}
+        End Get
+    End Property
+
+    <Theory, MemberData(NameOf(ComRptItems))>
+    Public Sub ReportCriteriaScreenOpensForItsMenuItem(item As String, index As Integer)
+        Using menu = LoggedInMenu()
+            Dim screen = OpenReport(Of WindowsApplication1.frmcomrpt)(menu, item)
+            Assert.Equal(index, screen.pnMenuIndex)
+            Assert.True(screen.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReportCriteriaScreenRefusesAnEmptyFromDate()
+        Using menu = LoggedInMenu()
+            Dim screen = OpenReport(Of WindowsApplication1.frmcomrpt)(menu, "mnuutireport1")
+            Dim from = CType(Member(screen, "ddpFromdate"), DevExpress.XtraEditors.DateEdit)
+            from.EditValue = Nothing
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "btnOk_Click", screen, EventArgs.Empty)))
+            Assert.NotEqual("", from.ErrorText)
         End Using
     End Sub
 End Class
