@@ -127,19 +127,6 @@ Module LdBrokerageMembers
     End Function
 End Module
 
-Namespace My
-    Partial Friend Module MyProject
-        Partial Friend NotInheritable Class MyForms
-            ''' <summary>The main form the screens name FrmMain is frmMenu.</summary>
-            Public ReadOnly Property FrmMain As frmMenu
-                Get
-                    Return frmMenu
-                End Get
-            End Property
-        End Class
-    End Module
-End Namespace
-
 Namespace Global.CCMService
     ''' <summary>The form's operation role under the name the delivery brokerage screen gives it: CCMRole.</summary>
     Friend Class CCMRole

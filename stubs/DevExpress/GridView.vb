@@ -899,7 +899,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ColumnPanelRowHeight As Integer = -1
         Public Property CustomizationFormBounds As Rectangle
         Public ReadOnly Property GroupSummary As New GridColumnSummaryItemCollection
-        Public ReadOnly Property FormatConditions As New List(Of Object)
+        Public ReadOnly Property FormatConditions As New Global.DevExpress.XtraGrid.StyleFormatConditionCollection
         Public ReadOnly Property FormatRules As New List(Of Object)
         Public Event RowCellClick As RowCellClickEventHandler
         Public Event RowClick As RowClickEventHandler
@@ -1139,6 +1139,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             LayoutTable().WriteXml(path, XmlWriteMode.WriteSchema)
         End Sub
 
+        Public Sub SaveLayoutToXml(path As String, options As OptionsLayoutBase)
+            SaveLayoutToXml(path)
+        End Sub
+
         Private Function LayoutTable() As DataTable
             Dim t As New DataTable("Layout")
             t.Columns.Add("FieldName") : t.Columns.Add("VisibleIndex", GetType(Integer)) : t.Columns.Add("Width", GetType(Integer))
@@ -1175,7 +1179,22 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Property BestFitMaxRowCount As Integer = -1
         Public Property ScrollStyle As ScrollStyleFlags
+        ''' <summary>Raised by a column's filter dialog, a filter's display text and each row's filter test; the stand-in filters through its DataView's RowFilter and shows no filter dialog, so it raises none of them.</summary>
+        Public Event CustomFilterDialog As CustomFilterDialogEventHandler
+        Public Event CustomFilterDisplayText As Global.DevExpress.XtraEditors.Controls.ConvertEditValueEventHandler
+        Public Event CustomRowFilter As Global.DevExpress.XtraGrid.Views.Base.RowFilterEventHandler
     End Class
+
+    Public Class CustomFilterDialogEventArgs
+        Inherits EventArgs
+        Public Sub New(column As GridColumn)
+            Me.Column = column
+        End Sub
+        Public ReadOnly Property Column As GridColumn
+        Public Property Handled As Boolean
+    End Class
+
+    Public Delegate Sub CustomFilterDialogEventHandler(sender As Object, e As CustomFilterDialogEventArgs)
 
     ''' <summary>How a grid view scrolls while its scroll bar is dragged.</summary>
     <Flags>
