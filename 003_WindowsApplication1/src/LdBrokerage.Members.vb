@@ -396,7 +396,69 @@ Class SearchAssignHelper
 End Class
 Class clsOperationRole
 End Class
+''' <summary>The terminal brokerage screen's slab checks under its names: JobBrokGridValidation's.</summary>
 Class Validator
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Function IsValidScripValueEdit(pbAllRows As Boolean, pcColName As String, pbFocusCol As Boolean) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcColName, pbFocusCol)
+    End Function
+    Public Function ValidateTextBoxLostFocus(pcCaption As String, pcMessage As String, pcColName As String, pbAllRows As Boolean) As Boolean
+        Return ValidateEndRs_Min(pbAllRows, pcColName, True)
+    End Function
+    Public Function ValidateRange(pbAllRows As Boolean, pnMax As Double, pcColName As String) As Boolean
+        Return ValidateEndRs_Max_OnSave(pbAllRows, pnMax, pcColName)
+    End Function
+    Public Function ValidateSpecialChars(pbAllRows As Boolean, pbFocusCol As Boolean, pnMessage As Integer, pcColName As String) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcColName, pbFocusCol)
+    End Function
+    Public Sub DevExpressGrGridKeyDown(e As KeyEventArgs)
+        If e.KeyCode = Keys.Delete Then RemoveRowFromGrid(e)
+    End Sub
+End Class
+
+''' <summary>The terminal brokerage screen's slab-row operations under its names: JobBrokGridValidation's.</summary>
+Class LdApplicationHelpers
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Sub ClearGridForCopy()
+        CommonGridView_Operation()
+    End Sub
+    Public Function ExitCellCheck(pbAllRows As Boolean, pcColName As String, pbFocusCol As Boolean) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcColName, pbFocusCol)
+    End Function
+    Public Sub EnterCellCheck(pbAllRows As Boolean, pbFocusCol As Boolean, pcColName As String, poNonEditColumns As Object)
+        ValidateOtherCols_VSquare(pbAllRows, pcColName, pcColName, pbFocusCol)
+    End Sub
+    ''' <summary>On the last row a new slab row follows, starting just above the last row's end.</summary>
+    Public Sub AddNewRowIfLastRow(poNonEditColumns As Object, pcColStart As String, pcColEnd As String, pbFocusCol As Boolean)
+        If mGridview.FocusedRowHandle <> mGridview.RowCount - 1 Then Return
+        Dim loTable As DataTable = TryCast(mGridview.DataSource, DataView)?.Table
+        If loTable Is Nothing Then Return
+        Dim loRow As DataRow = loTable.NewRow()
+        loRow(pcColStart) = Val(mGridview.GetRowCellValue(mGridview.FocusedRowHandle, pcColEnd)) + 0.01
+        loTable.Rows.Add(loRow)
+    End Sub
+    Public Function ValidateGridRecords(pbAllRows As Boolean, pcA As String, pcB As String, pcColStart As String, pcColEnd As String, pnMax As Double) As Boolean
+        Return ValidateEndRs(pbAllRows, pcColEnd, pnMax)
+    End Function
+    Public Function GetCurrentRowValues(poGridView As GridView, poNonEditColumns As Object) As ValidateParameters
+        Return FindMaxValueRow(poGridView, "BrokFirm")
+    End Function
+End Class
+
+''' <summary>
+''' The service the terminal brokerage screen saves through (LdError with DisplayDesktopTerminalBrok) is
+''' another program's server and no part of this one: each call answers that it is not served.
+''' </summary>
+Class TerminalBrokerageService
+    Public Function Send(pcCommand As String, parInputs As ArrayList, pcDatabase As String, pcServers As String, pcServer As String, pnMode As Integer) As String
+        Return "98Error: the service " & pcCommand & " is not part of this program"
+    End Function
 End Class
 Class clsLdTerminal
 End Class

@@ -698,3 +698,190 @@ Partial Public Class frmDisplayTurnover
         Return grVwTurnbrokslab.RowCount > 0
     End Function
 End Class
+
+Partial Public Class frmDisplayTerminalBrok
+    Private objLdAppHelper As LdApplicationHelpers
+    Private ReadOnly Property m_LBServers As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property Cm_Co As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property customer As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property Cm_User As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property MasterResType As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property CurrentUIMode As String
+        Get
+            Return mCucat
+        End Get
+    End Property
+    Private ReadOnly Property FlashInsertHelper As String
+        Get
+            Return mCucat
+        End Get
+    End Property
+    Private ReadOnly Property PickFromCcmFacade As TORVEDOR.clsLdmasterdetails
+        Get
+            Return LoadDBDetails
+        End Get
+    End Property
+    Private ReadOnly Property mnuMenu As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
+    Private Property m_CllhFormEvent As LanbeDexTeminalBrok_Helper
+        Get
+            Return obj
+        End Get
+        Set(value As LanbeDexTeminalBrok_Helper)
+            obj = value
+        End Set
+    End Property
+    Private ReadOnly Property LBServers As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ResDBType As String = "0"
+    Private Cm_conStr As String = "0"
+    Private ResType As String = "0"
+    Private ResDBName As String = String.Empty
+    Private m_DBServers As String = String.Empty
+    Private gesFileName As String = "LD"
+    Private IsViewOnlyForm As Boolean = False
+    ''' <summary>Set when another screen opens this one on a brokerage code (pcTermBrok).</summary>
+    Private IsAutoSearchTransNo As Boolean = True
+    Private UcNonEditColumns As Object = Nothing
+    Private Const UIModeInsertText As String = "I"
+    Private Const UIModeEditText As String = "U"
+    Private Const ViewState As String = "I"
+    Private Const NewState As String = "U"
+    Private Const gcCharPipe As String = "|"
+    Private Const gcCharTilde As String = "~"
+    Private Const DataOkStringValue As String = "99"
+    Private Const DisplayDesktopTerminalBrok As String = "DisplayDesktopTerminalBrok"
+    Private Const DBTBNAME_HELP As String = "\LDCCM.chm"
+    ' The columns of the terminal brokerage record and its slab grid.
+    Private Const DBTBFLD_BROK As String = "BrokCode"
+    Private Const DBTBFLD_TERMINAL As String = "Terminal"
+    Private Const DBTBFLD_MINBROK As String = "MinBrok"
+    Private Const DBTBFLD_MAKER As String = "Maker"
+    Private Const DBTBFLD_CHECK As String = "Checker"
+    Private Const DBTBFLD_STATUS As String = "Status"
+    Private Const DBTBFLD_ISDEFAULT As String = "IsDefault"
+    Private Const DBTBFLD_FARBROK As String = "FarBrok"
+    Private Const DBTBFLD_MINBROKFARCONTRCT As String = "MinBrokFarContract"
+    Private Const DBTBFLD_TERMMINBROK As String = "TermMinBrok"
+    Private Const DBTBFLD_FIRM As String = "FirmNumber"
+    Private Const DBTBFLD_GROUPS As String = "ID"
+    Private Const DBTBFLD_rATE As String = "BrokRise"
+    Private Const DBTBFLD_AMTFROM As String = "TermCode"
+    Private Const DISPFLD_SMGROUP_TRADE As String = "0"
+    Private ReadOnly moTerminalService As New TerminalBrokerageService
+
+    Private NotInheritable Class BarItemConstants
+        Public Const ExitMenu As String = UCMenuBar.MenuCaption.Exit
+        Public Const HelpMenu As String = UCMenuBar.MenuCaption.Refresh
+    End Class
+
+    ''' <summary>Builds the screen after its designer: the query builders, the slab checks, the firm list and the first record.</summary>
+    Private Sub SetFormDefaults()
+        moLdMasterDetail = LoadDBDetails
+        LDOBJECT = LoadDBDetails
+        ValidateInstance = New Validator(Me, grVwTerminalbrok)
+        InitializeForm()
+        ModifyFormForSecurities()
+    End Sub
+
+    Private Sub IntializeDisplayResource()
+        FillDNFillGrid()
+    End Sub
+
+    Private Sub SetCurrentLanbeDexConScripHelper(Of TInfo)(poForm As FrmCore)
+        SetDefaultValueAtLoad(Of TInfo)(poForm)
+    End Sub
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Overloads Function GetDataTable(pcSql As String, pcConnection As String) As DataTable
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection)
+    End Function
+
+    Private Function GetDisplayGridDT(pcSql As String, pcConnection As String) As DataView
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection).DefaultView
+    End Function
+
+    Private Sub ShowErrMsgBox(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Sub ExceptionMgr(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Function CustomMesgBox(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+        Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+
+    Private Function LdError(pcCommand As String, parInputs As ArrayList, pcDatabase As String, pcServers As String, pcServer As String, pnMode As Integer) As Object
+        Return moTerminalService.Send(pcCommand, parInputs, pcDatabase, pcServers, pcServer, pnMode)
+    End Function
+
+    Private Sub CmbFirmNoBindScrips(pcBrokCode As String, pcFirms As Object)
+        FillDNFillGrid()
+    End Sub
+
+    Private Sub CheckEditable(e As KeyEventArgs)
+        grVwTerminalbrok_PreviewKeyDown(e)
+    End Sub
+
+    Private Sub CellDisplayTextChanged(e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs)
+        grVwFirmDetails_FocusedColumnChanged(e)
+    End Sub
+
+    ''' <summary>Add (True) or modify: the code is editable only on add.</summary>
+    Private Sub EnableDisplayAfterNewSave(pbAdd As Boolean, pbEnable As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean)
+        mCucat = If(pbAdd, UIModeInsertText, UIModeEditText)
+        ctxtBrokCode.Enabled = pbAdd
+        If pbAdd Then ctxtBrokCode.Text = String.Empty
+    End Sub
+
+    Private Function CommonAfterEditMsg(ByRef pcResult As String) As Boolean
+        Return IsBrokDeclarationOk(pcResult)
+    End Function
+
+    Private Sub xfrmaddDisplayTerminalBrokitem()
+        SetDefaultValues()
+    End Sub
+
+    Private Sub xfrmEditdsipTeminalbrokItem()
+        EditDefaultValues()
+    End Sub
+
+    Private Sub xfrmSaveDisplayTerminalBrok()
+        DBOperationAfterSave()
+    End Sub
+
+    Private Sub xfrmDeletedisplayTerminalBrok()
+        CommonAfterOperation()
+    End Sub
+End Class

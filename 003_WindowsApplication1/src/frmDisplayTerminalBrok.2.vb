@@ -43,7 +43,7 @@ Partial Public Class frmDisplayTerminalBrok
     Public Overrides Sub ClearForm(ByVal e As System.Windows.Forms.KeyEventArgs, _
             ByRef grVwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView)
         MyBase.ClearForm(e, grVwFirmDetails)
-        If CType(e, CcmKeyEventArgs).ClearCopy Then
+        If CType(e, CcmKeyEventArgs).mbClearYes Then
             ' The copy grid is cleared only when the key event asks for it.
             objLdAppHelper.ClearGridForCopy()
         End If

@@ -147,17 +147,6 @@ Partial Public Class frmMenu
         frmComRptLet.Show()
     End Sub
 
-    Private Sub mnuTerminalBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTerminalBrok.ItemClick
-        MainformDisplay()
-        ' Both shared flags are cleared for the same reason before the plain menu path opens the
-        ' form.
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayTerminalBrok.MdiParent = Me
-        frmDisplayTerminalBrok.Show()
-        mnuTerminalBrok.Enabled = False
-    End Sub
-
     Private Sub mnuldproduct_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldproduct.ItemClick
         MainformDisplay()
         frmLdProductmaster.MdiParent = Me

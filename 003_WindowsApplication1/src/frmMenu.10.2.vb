@@ -37,4 +37,15 @@ Partial Public Class frmMenu
         mnuExtraChargeMast.Enabled = False
     End Sub
 
+    Private Sub mnuTerminalBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTerminalBrok.ItemClick
+        MainformDisplay()
+        ' Both shared flags are cleared for the same reason before the plain menu path opens the
+        ' form.
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayTerminalBrok.MdiParent = Me
+        frmDisplayTerminalBrok.Show()
+        mnuTerminalBrok.Enabled = False
+    End Sub
+
 End Class

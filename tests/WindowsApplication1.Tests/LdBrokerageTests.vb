@@ -32,6 +32,7 @@ Public Class LdBrokerageTests
     <InlineData("mnuJobBrok", "frmDisplayJobBrok")>
     <InlineData("mnuTurnoverBrok", "frmDisplayTurnover")>
     <InlineData("mnuBrokSchemeMaster", "frmBrokschemeMaster")>
+    <InlineData("mnuTerminalBrok", "frmDisplayTerminalBrok")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
