@@ -49,7 +49,7 @@ Public Class LanbeDexOptionBrok_Helper
     ''' In the live query, Maker, Checker and Status are empty literals. This keeps the column set
     ''' the same as the staging query's.
     ''' </summary>
-    Public Function GetDisplayQuery_Helper(Optional ByVal lnQuerySeq As Integer = 2) As String
+    Public Function GetDisplayQuery_Helper(Optional ByVal lnQuerySeq As Integer = 2, Optional ByVal gcksinsql As String = "0") As String
         Return GetProperValue(GetDisplayQuery_Query(), " SELECT TBLCCMFOWRITMAST.CFIRMNUMBER AS ""FirmNumber"", " &
          "TBLCCMFOWRITMAST.CBROKCODE AS ""BrokCode"", " &
          "TBLCCMFOWRITMAST.CBROKNAME AS ""BrokName"", " &

@@ -392,7 +392,58 @@ Class CommonFrmFunc
         Return FindMaxValueRow(poGridView, If(pcColName = String.Empty, "End", pcColName))
     End Function
 End Class
+''' <summary>The option brokerage screen's F2 search in its slab grid: the firm's scrips, as FirmExistence finds them.</summary>
 Class SearchAssignHelper
+    Inherits FirmExistence
+    Private ReadOnly moGridView As GridView
+    Public Sub New(poForm As Object, poGridView As GridView)
+        MyBase.New(poForm)
+        moGridView = poGridView
+    End Sub
+    Public Sub LookupSearch(e As KeyEventArgs)
+        If e.KeyCode <> Keys.F2 OrElse moGridView.FocusedColumn Is Nothing Then Return
+        ScripSearch(moGridView.FocusedColumn.FieldName, moGridView.FocusedColumn.FieldName, moGridView)
+    End Sub
+End Class
+
+''' <summary>The option brokerage screen's slab checks and new rows under its names: JobBrokGridValidation's.</summary>
+Class LdGridRowUpDownHelper
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Sub AddOptionRows()
+        CommonGridView_Operation()
+    End Sub
+    Public Function ValidateLastRow(pbAllRows As Boolean, pcColEnd As String, pbFocusCol As Boolean) As Boolean
+        Return ValidateEndRs_Min(pbAllRows, pcColEnd, pbFocusCol)
+    End Function
+    Public Function ValidateNumeric(pcCaption As String, pcColStart As String, pcColEnd As String, pbAllRows As Boolean) As Boolean
+        Return ValidateStartAndEnd(pcCaption & ": the end amount must be more than the start amount.", pcColStart, pcColEnd, pbAllRows)
+    End Function
+    Public Function ValidateMaxValue(pbAllRows As Boolean, pnMax As Double, pcColEnd As String) As Boolean
+        Return ValidateEndRs_Max_OnSave(pbAllRows, pnMax, pcColEnd)
+    End Function
+    Public Function CheckPercentage(pbAllRows As Boolean, pbFocusCol As Boolean, pcColName As String, pcCaption As String) As Boolean
+        Return ValidateOtherCols_Brokerage(pbAllRows, pbFocusCol, pcColName, pcCaption)
+    End Function
+    Public Function ValidateForeignKeys(pbAllRows As Boolean, pcStartCaption As String, pcEndCaption As String, pcColStart As String, pcColEnd As String, pnMax As Double) As Boolean
+        Return ValidateEndRs(False, pcColEnd, pnMax) AndAlso ValidateStartAndEnd(pcEndCaption & " must be more than " & pcStartCaption & ".", pcColStart, pcColEnd, False)
+    End Function
+    Public Function GetMyParam(poGridView As GridView, pcColEnd As String) As ValidateParameters
+        Return FindMaxValueRow(poGridView, pcColEnd)
+    End Function
+End Class
+
+''' <summary>
+''' The transaction service the option brokerage screen saves through (ExecTransaction with
+''' OPTIONBROKER_INSERT) is another program's server and no part of this one: each call answers that
+''' it is not served.
+''' </summary>
+Class OptionBrokerageService
+    Public Function ExecTransaction(pcCommand As String, parParams As ArrayList, pcSession As String, pcConnection As String, pcServer As String, pnMode As Integer) As String
+        Return "98Error: the service " & pcCommand & " is not part of this program"
+    End Function
 End Class
 Class clsOperationRole
 End Class

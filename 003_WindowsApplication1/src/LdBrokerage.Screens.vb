@@ -885,3 +885,195 @@ Partial Public Class frmDisplayTerminalBrok
         CommonAfterOperation()
     End Sub
 End Class
+
+Partial Public Class frmDisplayOptionBrok
+    Private moGdRowUpDownHelper As LdGridRowUpDownHelper
+    Private mIsDefault As Object
+    Private ReadOnly Property CurrentDpCode As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property mcSearchStr As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property msFormCaption As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property CallMode As String
+        Get
+            Return mCucat
+        End Get
+    End Property
+    Private ReadOnly Property defHostLoginID As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Private ReadOnly Property TransServerList As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private Property clsDataLayer As LanbeDexOptionBrok_Helper
+        Get
+            Return pcLanbeDexOptionBrok
+        End Get
+        Set(value As LanbeDexOptionBrok_Helper)
+            pcLanbeDexOptionBrok = value
+            mObjDisplayOptionBrok_Helper = value
+        End Set
+    End Property
+    Private MainConnection As String = "0"
+    Private cCnStr As String = "0"
+    Private iniConvID As String = String.Empty
+    Private SessionID As String = String.Empty
+    Private TransConnection As String = String.Empty
+    Private IsWriterBrokerRole As Boolean = False
+    ''' <summary>Set when another screen opens this one on a brokerage code (pcOptionBrok).</summary>
+    Private ConfigSdat As Boolean = True
+    Private Const valSepOne As String = "|"
+    Private Const valsepfour As String = "="
+    Private Const valSepRecord As String = "~"
+    Private Const TransSessionKey As String = "Session_Id="
+    Private Const TransSuccessCode As String = "99"
+    Private Const ErrMsgMarker As String = "Error"
+    Private Const ErrMsgSeparator As Char = "~"c
+    Private Const ErrMsgPrefix As String = "Error:"
+    Private Const C_GRANT_DISP As String = "I"
+    Private Const C_GRANT_DEL_DISP As String = "U"
+    Private Const C_CHM_FILE_NAME As String = "\LDCCM.chm"
+    Private Const C_FN_DISPLAYOPTBROK As String = "120501"
+    Private Const C_ID_OPTIONGEN_BR As String = "120502"
+    Private Const C_ID_OPTIONGEN_BR_DES As String = "120503"
+    Private Const C_FN_OPTIONGEN_FIRMS As String = "120504"
+    Private Const C_BROK_MINBROK As String = "120505"
+    Private Const C_FN_OPTBROK_DFLT As String = "120506"
+    Private Const FM_FN As String = "OPTBROKADD"
+    Private Const MN_FN As String = "OPTBROKEDIT"
+    Private Const SM_MF_FN_DISPLAYOPTIONBRKS As String = "OPTBROKDEL"
+    Private Const colBrokCode As String = "OPTBROK_ID"
+    Private Const colBrokCodeAlias As String = "OPTBROK_ID"
+    Private ReadOnly moOptionService As New OptionBrokerageService
+
+    ''' <summary>The option brokerage record's columns and captions, and its query builder.</summary>
+    Private NotInheritable Class clsDisplayOptionBroker
+        Public Const colSLABFROM_AMOUNT As String = "SLABFROM_AMOUNT"
+        Public Const colSLABTO_AMOUNT As String = "SLABTO_AMOUNT"
+        Public Const colBroker As String = "BROKERAGE"
+        Public Const colFirmNo As String = "FIRMNO"
+        Public Const colCucat As String = "CUCAT"
+        Public Const ColCucat2 As String = "CUCAT"
+        Public Const CodeMaker As String = "MAKER"
+        Public Const CodeChecker As String = "CHECKER"
+        Public Const CodeRecDate As String = "RECDATE"
+        Public Const ColOptionbrok As String = "Option brokerage"
+        Public Const COLBrok As String = "Brokerage Code cannot be empty"
+        Public Const COLBrokDesc As String = "Brokerage Description cannot be empty"
+        Public Const DispFirmNo As String = "Firm No cannot be empty"
+        Public Const DispBroker As String = "Brokerage"
+        Public Const DispSlabFrom As String = "the start amount"
+        Public Const DispSlabTo As String = "The end amount"
+        Public Const DefaultNullText As String = ""
+        Public Shared Function getDisplayOptionBrok(poSession As TORVEDOR.clsconnection, pnMode As Integer, pcCode As String, pcFirm As String, pcFlag As String, pcConnection As String) As String
+            Return New TORVEDOR.clsLdmasterdetails().getDisplayOptionBrok(poSession, pnMode, pcCode, pcFirm, pcFlag, pcConnection)
+        End Function
+    End Class
+    Private NotInheritable Class CallType
+        Public Const ConCallAdd As String = "I"
+    End Class
+    Private NotInheritable Class MasterTables
+        Public Const OptionBrok As String = "TBLOPTIONBROKMASTER"
+        Public Const OptionBrokAlias As String = "TBLCCMOPTIONBROKMAST"
+    End Class
+    Private NotInheritable Class OptionBrok
+        Public Const BrokDesc As String = "Brokerage Code"
+    End Class
+    Private NotInheritable Class ConScripBrok
+        Public Const mnuExit As String = UCMenuBar.MenuCaption.Exit
+        Public Const mnuColumnFilter As String = UCMenuBar.MenuCaption.Refresh
+    End Class
+    Private NotInheritable Class MenuDefinitions
+        Public NotInheritable Class RoleMenus
+            Public Shared ReadOnly Property RootMenuItemsForRole As frmMenu
+                Get
+                    Return My.Forms.frmMenu
+                End Get
+            End Property
+        End Class
+    End Class
+
+    ''' <summary>Builds the screen after its designer: the query builders, the slab checks, the firm list and the first record.</summary>
+    Private Sub InitializeForm()
+        mObjMasDet = pcldmasterdetails
+        mObjSearchAssignHelper = New SearchAssignHelper(Me, grVwOptionbrok)
+        Initialization()
+    End Sub
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Function ReadonlyRecords(pcSql As String, pcConnection As String) As DataView
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection).DefaultView
+    End Function
+
+    Private Function PopRecordset(pcSql As String, pcConnection As String) As DataTable
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection)
+    End Function
+
+    Private Sub HandleException(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Sub ErrorExceptionHandling(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Sub ShowCustomerDetailPanel(poGridView As GridView)
+        SetGridFeatures_Base(poGridView)
+    End Sub
+
+    Private Sub ProcessPreviousData(Of TInfo)(poForm As FrmCore)
+        SetDefaultValueAtLoad(Of TInfo)(poForm)
+    End Sub
+
+    Private Function ExecTransaction(pcCommand As String, parParams As ArrayList, pcSession As String, pcConnection As String, pcServer As String, pnMode As Integer) As String
+        Return moOptionService.ExecTransaction(pcCommand, parParams, pcSession, pcConnection, pcServer, pnMode)
+    End Function
+
+    Private Sub FillProductDetails(pcBrokCode As String, pcFirms As String)
+        SetFillMstDetails(pcBrokCode, pcFirms)
+    End Sub
+
+    ''' <summary>Add (True) or modify: the code is editable only on add.</summary>
+    Private Sub SetControlState(pbAdd As Boolean, pbEnable As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean)
+        mCucat = If(pbAdd, C_GRANT_DISP, C_GRANT_DEL_DISP)
+        SetControlEnableDisable(pbAdd)
+        If pbAdd Then ctxtBrokCode.Text = String.Empty
+    End Sub
+
+    Private Function ValidateRecord() As Boolean
+        Return CheckMandatoryMstFields()
+    End Function
+
+    Private Function ProcessRecord(ByRef pcResult As String) As Boolean
+        Return ConstructTransactionXml(pcResult)
+    End Function
+
+    Private Sub KeyHandler(e As KeyEventArgs)
+        grVwOptionbrok_PreviewKeyDown(e)
+    End Sub
+
+    Private Sub FillFirmleveGridDetails(e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs)
+        grVwOptionbrok_FocusedColumnChanged(e)
+    End Sub
+
+    Private Sub display_add_form_header()
+        AdjustButtons()
+    End Sub
+End Class

@@ -19,7 +19,7 @@ Partial Public Class frmDisplayOptionBrok
         MyBase.ClearForm(e, grVwFirmDetails)
         ' Option rows are re-added only when the clear came from Ctrl+Backspace, after the base
         ' clear has run.
-        If CType(CObj(e), CcmKeyEventArgs).IsCtrlPlusBackspace Then
+        If CType(CObj(e), CcmKeyEventArgs).mbClearYes Then
             moGdRowUpDownHelper.AddOptionRows()
         End If
     End Sub

@@ -19,13 +19,6 @@ Partial Public Class frmMenu
         mnunsdlcharges.Enabled = False
     End Sub
 
-    Private Sub mnuOptWriterBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOptWriterBrok.ItemClick
-        MainformDisplay()
-        frmDisplayOptionBrok.MdiParent = Me
-        frmDisplayOptionBrok.Show()
-        mnuOptWriterBrok.Enabled = False
-    End Sub
-
     Private Sub mnucytevoaudit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucytevoaudit.ItemClick
         frmAuditBrokerage.MdiParent = Me
         frmAuditBrokerage.Show()

@@ -48,4 +48,11 @@ Partial Public Class frmMenu
         mnuTerminalBrok.Enabled = False
     End Sub
 
+    Private Sub mnuOptWriterBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOptWriterBrok.ItemClick
+        MainformDisplay()
+        frmDisplayOptionBrok.MdiParent = Me
+        frmDisplayOptionBrok.Show()
+        mnuOptWriterBrok.Enabled = False
+    End Sub
+
 End Class

@@ -1041,7 +1041,8 @@ Namespace DevExpress.XtraEditors
 
         Public Overrides Property Text As String
             Get
-                Return Properties.Caption
+                ' A control's text is never Nothing (a window is made with it).
+                Return If(Properties.Caption, String.Empty)
             End Get
             Set(value As String)
                 Properties.Caption = value

@@ -33,6 +33,7 @@ Public Class LdBrokerageTests
     <InlineData("mnuTurnoverBrok", "frmDisplayTurnover")>
     <InlineData("mnuBrokSchemeMaster", "frmBrokschemeMaster")>
     <InlineData("mnuTerminalBrok", "frmDisplayTerminalBrok")>
+    <InlineData("mnuOptWriterBrok", "frmDisplayOptionBrok")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
