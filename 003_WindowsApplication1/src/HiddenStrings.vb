@@ -2,6 +2,11 @@
 ' gives the string at offset n of that table, 008's Resources.StringResources, which is not in the repository, so
 ' every lookup gives Nothing (README, Hidden strings). Nothing here decodes: a reader only hands the offset on.
 Namespace Global.A
+    Friend NotInheritable Class StringResources
+        Public Shared Function GetString(ByVal n As Integer) As String
+            Return Global.Resources.StringResources.ReadString(n)
+        End Function
+    End Class
     Friend NotInheritable Class ccdeda7cb7de18ad0e3a33e70934b377d
         Public Shared Function cda349dbc7c82f72eec74e03f8d61da9b(ByVal n As Integer) As String
             Return Global.Resources.StringResources.ReadString(n)

@@ -660,6 +660,41 @@ Class SchemaResult
     End Function
 End Class
 
+''' <summary>The normal device brokerage screen's slab grid operations: locking it after an operation.</summary>
+Class LDCommon
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Sub ToggleControls()
+        CommonGridView_Operation()
+    End Sub
+End Class
+
+''' <summary>The normal device brokerage screen's code check: its code column in the brokerage master.</summary>
+Class LdPeriodMapping
+    Public Sub New(poForm As Form)
+    End Sub
+    Public Function GetPropertyValue(pcPrefix As String, pcSuffix As String) As String
+        Return pcPrefix & "BrokCode" & pcSuffix
+    End Function
+End Class
+
+''' <summary>
+''' The gateway the normal device brokerage screen sends its record and device list through
+''' (SessionClientTcpMaster) is another program's server and no part of this one: each call answers that
+''' it is not served.
+''' </summary>
+Class DeviceGatewayClient
+    Public Function SendParamtoGateService(pcCommand As String, parParams As ArrayList, pcAddress As String, pnPort As Integer, pcWeb As String, pnMode As Long) As String
+        Return "98Error: the gateway service " & pcCommand & " is not part of this program"
+    End Function
+    Public Function PureIpMessageTransmitter(pcMessage As String, pcAddress As String, pnPort As Integer, pcWeb As String, ByRef pcError As String, pbAsync As Boolean) As DataTable
+        pcError = "The gateway service is not part of this program"
+        Return New DataTable()
+    End Function
+End Class
+
 Class frmPopupDeviationBrok
 End Class
 Class LdamUtilityEntryFifo

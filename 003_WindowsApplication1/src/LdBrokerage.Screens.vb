@@ -1077,3 +1077,290 @@ Partial Public Class frmDisplayOptionBrok
         AdjustButtons()
     End Sub
 End Class
+
+Partial Public Class frmNormalDeviceBrok
+    Private myObjCommon As LDCommon
+    Private myObjPeriodMapping As LdPeriodMapping
+    Private _IsDefault As Object
+    Private ReadOnly Property gcCompanyCode As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property gcFinancialYear As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property PADQ As TORVEDOR.clsLdmasterdetails
+        Get
+            Return Ldmasterdetails
+        End Get
+    End Property
+    Private ReadOnly Property psCommonMaster As TORVEDOR.clsLdmasterdetails
+        Get
+            Return Ldmasterdetails
+        End Get
+    End Property
+    Private gcConnectionName As String = "0"
+    Private gbLimitMenuItems As Boolean = False
+    Private Const xcIncludeSpclChars As String = "'"
+    Private Const TIME_EMPTY_RULE As String = "N"
+    Private Const TIME_LABEL_NAME As String = "End amount"
+    Private Const LBLINCLUSIVEBROK As String = "Brokerage"
+    Private Const CONSTANTSTATUSLABELNAME As String = "Slab: Press Enter on the last row to add a row."
+    Private Const pscUniqueStringSaperator As String = ","
+    Private Const pcUniqueStringSaperator As String = ","
+    ' The field names of the brokerage record the save sends, each followed by its value.
+    Private Const LBLTOTALBROKLABEL As String = "MinTotalBrok="
+    Private Const LBLMINBROKLABEL As String = "MinBrok="
+    Private Const LBLMINBROKAPPLICABILITY As String = "MinApplicability="
+    Private Const TxtMaxOrderBrokScripWise As String = "MaxOrderBrok="
+    Private Const TxtFarContracts As String = "FarContractBrok="
+    Private Const TxtMinBrokpaisa As String = "MinOrderPer="
+    Private Const TxtFoMaxBrok As String = "FOMaxBrok="
+    Private Const TxtMinBrokCash As String = "MinTotalCashBrok="
+    Private Const TxtMaxOrderBrokLeg2ScripWise As String = "MaxOrderBrokLeg2="
+    Private Const TxtMinTotBrokLeg2 As String = "MinTotalBrokLeg2="
+    Private ReadOnly SessionClientTcpMaster As New DeviceGatewayClient
+    ' The slab grid's columns under the names the save and checks use.
+    Private ReadOnly Property colBegin As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return ColStart
+        End Get
+    End Property
+    Private ReadOnly Property colEndTime As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return colEnd
+        End Get
+    End Property
+    Private ReadOnly Property colTs As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return colBrokRs
+        End Get
+    End Property
+    Private ReadOnly Property colBeginDate As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return ColDSquareRs
+        End Get
+    End Property
+    Private ReadOnly Property colEndDate As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return ColVSquareRs
+        End Get
+    End Property
+    Private ReadOnly Property colBeginTime As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return colOpenPosRs
+        End Get
+    End Property
+    Private ReadOnly Property colFutBrokerage As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return ColBrokerage
+        End Get
+    End Property
+
+    ''' <summary>The report kinds the query builder takes: the navigator's list, the display and the slab grid.</summary>
+    Private NotInheritable Class enumReportType
+        Public Const DISPLAY_DATA As Integer = 3
+        Public Const CSV As Integer = 1
+        Public Const DATATABLE As Integer = 2
+    End Class
+    Private NotInheritable Class enumParentMenues
+        Public Shared ReadOnly Property mnuDeliveryDeviceBrok As DevExpress.XtraBars.BarButtonItem
+            Get
+                Return My.Forms.frmMenu.mnuNormalDeviceBrok
+            End Get
+        End Property
+    End Class
+    Private NotInheritable Class MenuID
+        Public Const RefreshDN As String = UCMenuBar.MenuCaption.Refresh
+        Public Const BackAdd As String = UCMenuBar.MenuCaption.Browse
+    End Class
+    Private NotInheritable Class Message
+        Public Const BROKERAGE_MESSAGE_TEXT As String = "Brokerage must be a number from 0 to 100."
+    End Class
+    ''' <summary>The names of the record's fields in the list its save sends, and the reply's success prefix.</summary>
+    Private NotInheritable Class MessageCaption
+        Public Const VSQUARENUM As String = "Square-up brokerage"
+        Public Const COMPACCOUNTNAME As String = "WB"
+        Public Const STREAMTYPE As String = "Firms="
+        Public Const PROVIDER As String = "Provider="
+        Public Const LOCATION As String = "Mode="
+        Public Const BROKCODE As String = "BrokCode="
+        Public Const DEVICE_NAME As String = "Device="
+        Public Const BROKNAME As String = "BrokName="
+        Public Const ISDEFAULT As String = "IsDefault="
+        Public Const BROKSLAB As String = "Slabs="
+        Public Const BUSINESSPROFILETYPE As String = "Profile="
+        Public Const ACTION As String = "Address="
+        Public Const MAXOPENPOSITIONBROK As String = "MaxOpenPosBrok="
+        Public Const OPENPOSITIONLOTWISEBROK As String = "OpenPosLotwiseBrok="
+        Public Const DefineBroker As String = "DefineBroker"
+        Public Const [True] As String = "99"
+    End Class
+    Private NotInheritable Class Enumerations
+        Public Enum Security
+            BROKER
+        End Enum
+        Public Enum ProcessingFlag
+            L
+        End Enum
+    End Class
+    ''' <summary>The client's address, role and version the gateway request carries.</summary>
+    Private NotInheritable Class Globals
+        Public Const Role As Integer = 0
+        Public Const Async As Boolean = False
+        Public Const SenderPortNumber As Integer = 0
+        Public Const VersionWB As String = "CCM"
+        Public Const Provider As String = "ORACLE"
+        Public Shared ReadOnly Property SenderIpAddress As String
+            Get
+                Return "127.0.0.1"
+            End Get
+        End Property
+        Public Shared ReadOnly Property CommonOverWeb As String()
+            Get
+                Return gcDataString
+            End Get
+        End Property
+        Public Shared Sub LogException(ex As Exception, frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+        Public Shared Function ShowMessageBox(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+            Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+        End Function
+    End Class
+    ''' <summary>The user, database and messages the screen's queries and saves use.</summary>
+    Private NotInheritable Class psCCMSystemInfo
+        Public Const mcCreateRowtoCustomer As Boolean = True
+        Public Const csSQLWithORAAP As String = "0"
+        Public Shared ReadOnly Property UserNameCommon As TORVEDOR.clsconnection
+            Get
+                Return LdSession
+            End Get
+        End Property
+        Public Shared ReadOnly Property CoBrCode As String
+            Get
+                Return gcBrokslabcheckermaker
+            End Get
+        End Property
+        Public Shared Function CheckNull(Of T)(value As Object) As T
+            Return LdBrokerageMembers.CheckNull(Of T)(value)
+        End Function
+        Public Shared Function ReturnDataTable(pcSql As String, pcConnection As String) As DataTable
+            Return LdBrokerageMembers.GetData(pcSql, pcConnection)
+        End Function
+        Public Shared Sub DisplayError(ex As Exception, frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+        Public Shared Function DisplayMessageWithOkCancel(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+            Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+        End Function
+    End Class
+
+    ''' <summary>Builds the screen after its designer: the query builders, the slab checks, the firm list and the first record.</summary>
+    Private Sub InitForm()
+        objclsLdmasterdetails = Ldmasterdetails
+        prInitializeMe()
+    End Sub
+
+    Private Sub InitializeControls()
+        prFillJobbbrokslab()
+    End Sub
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Sub prCatchHandler(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Sub prMakeItemReadyOnly(poGridView As GridView)
+        poGridView.OptionsBehavior.Editable = False
+    End Sub
+
+    Private Sub RptDesignsB4Print(Of TInfo)(poForm As FrmCore)
+        SetDefaultValueAtLoad(Of TInfo)(poForm)
+    End Sub
+
+    Private Function GetDeliveryDeviceBrok(pnRole As Integer, pnMode As Integer, pcCode As String, pcFirm As String, pcFlag As String, pbAsync As Boolean) As String
+        Return objclsLdmasterdetails.getDeliveryDeviceBrok(LdSession, pnMode, pcCode, pcFirm, pcFlag)
+    End Function
+
+    Private Function ValidateGridBeforeSave(pbAllRows As Boolean, pcColRate As String, pcCaption As String, pcColStart As String, pcColEnd As String, pnMax As Double) As Boolean
+        Return myObjCommon.ValidateEndRs(pbAllRows, pcColEnd, pnMax) AndAlso myObjCommon.ValidateStartAndEnd(TIME_LABEL_NAME & " must be more than the start amount.", pcColStart, pcColEnd, pbAllRows)
+    End Function
+
+    Private Function ValidateGridBeforeAdd(poGridView As GridView, pcColEnd As String) As ValidateParameters
+        Return myObjCommon.FindMaxValueRow(poGridView, pcColEnd)
+    End Function
+
+    Private Function ValidateCells(pbAllRows As Boolean, pcColEnd As String, pbFocusCol As Boolean) As Boolean
+        Return myObjCommon.ValidateEndRs_Min(pbAllRows, pcColEnd, pbFocusCol)
+    End Function
+
+    Private Function ValidateGridColumnOnMaxCount(pcCaption As String, pcColStart As String, pcColEnd As String, pbAllRows As Boolean) As Boolean
+        Return myObjCommon.ValidateStartAndEnd(pcCaption & " must be more than the start amount.", pcColStart, pcColEnd, pbAllRows)
+    End Function
+
+    Private Function ValidateGridEmptyCell(pbAllRows As Boolean, pbFocusCol As Boolean, pcCaption As String, pcMessage As String) As Boolean
+        Return myObjCommon.ValidateOtherCols_Brokerage(pbAllRows, pbFocusCol, ColBrokerage.FieldName, pcCaption)
+    End Function
+
+    Private Function ValidateAndDisplayMessageforDSquarecell(pbAllRows As Boolean, pbFocusCol As Boolean) As Boolean
+        Return myObjCommon.ValidateOtherCols_VSquare(pbAllRows, ColDsquare.FieldName, "Delivery square-up brokerage", pbFocusCol)
+    End Function
+
+    Private Function ValidateGridColumnRange(pbAllRows As Boolean, pcColName As String, pcCaption As String, pbFocusCol As Boolean) As Boolean
+        Return myObjCommon.ValidateOtherCols_VSquare(pbAllRows, ColVSquare.FieldName, pcCaption, pbFocusCol)
+    End Function
+
+    Private Function ValidateAndDisplayMessageofOpenPositioncell(pbAllRows As Boolean, pbFocusCol As Boolean) As Boolean
+        Return myObjCommon.ValidateOtherCols_VSquare(pbAllRows, ColOpenPosition.FieldName, "Open position brokerage", pbFocusCol)
+    End Function
+
+    Private Function CheckControlValidation(poControl As Control, pcMessage As String) As Boolean
+        Return ValidateSearchControl(poControl, pcMessage)
+    End Function
+
+    Private Function CheckNumericEditValidationCheckyValue(pbAllRows As Boolean, pcColName As String, pbFocusCol As Boolean) As Boolean
+        Return Val(dtxtminbrok.Text) >= 0
+    End Function
+
+    Private Function CheckCalcEditMaxValidation(pbAllRows As Boolean, pnMax As Double, pcColName As String) As Boolean
+        Return Val(dtxtminbrok.Text) <= pnMax
+    End Function
+
+    Private Function CheckCalcEditValueRange(pbAllRows As Boolean, pcMin As String, pcMax As String) As Boolean
+        Return Val(dtxtMaxOrderBrok.Text) = 0 OrElse Val(dtxtMaxOrderBrok.Text) >= Val(dtxtminbrok.Text)
+    End Function
+
+    Private Sub FillDetailsGrid(pcBrokCode As String, pcFirms As String)
+        prFillJobbbrokslab(pcFirms, pcBrokCode)
+    End Sub
+
+    Private Sub DuplicateRowInGrid(e As KeyEventArgs)
+        grVwJobbbrokslab_PreviewKeyDown(e)
+    End Sub
+
+    Private Sub ValidateGridCell(e As KeyEventArgs)
+        If e.KeyCode = Keys.Delete Then myObjCommon.RemoveRowFromGrid(e)
+    End Sub
+
+    Private Sub CheckIfBeingCopied(e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs)
+        grVwJobbbrokslab_FocusedColumnChanged(e)
+    End Sub
+
+    ''' <summary>Add (True) or modify: the code is editable only on add.</summary>
+    Private Sub SetControlsState(pbAdd As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean)
+        mCucat = If(pbAdd, "I", "U")
+        SetControlStatus(pbAdd)
+        If pbAdd Then ctxtBrokCode.Text = String.Empty
+    End Sub
+
+    Private Function SaveDfValue(ByRef pcResult As String) As Boolean
+        Return PrepareDefineData(pcResult)
+    End Function
+End Class

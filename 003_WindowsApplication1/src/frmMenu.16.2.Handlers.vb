@@ -126,17 +126,6 @@ Partial Public Class frmMenu
         mnuUtiProductPermission.Enabled = False
     End Sub
 
-    Private Sub mnuNormalDeviceBrok_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNormalDeviceBrok.ItemClick
-        MainformDisplay()
-        ' These are the same shared flags, cleared for the same reason before the normal brokerage
-        ' screen opens.
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmNormalDeviceBrok.MdiParent = Me
-        frmNormalDeviceBrok.Show()
-        mnuNormalDeviceBrok.Enabled = False
-    End Sub
-
     Private Sub mnurptTeleAuditor_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptTeleAuditor.ItemClick
         ' Each click builds a fresh frmRptAll. pnMenuIndex is the only setting that differs
         ' between these report items, and it is set before Show.

@@ -49,4 +49,15 @@ Partial Public Class frmMenu
         mnuDeliveryDeviceBrok.Enabled = False
     End Sub
 
+    Private Sub mnuNormalDeviceBrok_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNormalDeviceBrok.ItemClick
+        MainformDisplay()
+        ' These are the same shared flags, cleared for the same reason before the normal brokerage
+        ' screen opens.
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmNormalDeviceBrok.MdiParent = Me
+        frmNormalDeviceBrok.Show()
+        mnuNormalDeviceBrok.Enabled = False
+    End Sub
+
 End Class

@@ -44,7 +44,7 @@ Partial Public Class frmNormalDeviceBrok
         MyBase.ClearForm(e, grVwFirmDetails)
         ' e must be a CcmKeyEventArgs. Controls are toggled again only when the clear actually
         ' emptied the fields.
-        If CType(e, CcmKeyEventArgs).CLEAR_FIELDS Then
+        If CType(e, CcmKeyEventArgs).mbClearYes Then
             Me.myObjCommon.ToggleControls()
         End If
     End Sub

@@ -34,6 +34,7 @@ Public Class LdBrokerageTests
     <InlineData("mnuBrokSchemeMaster", "frmBrokschemeMaster")>
     <InlineData("mnuTerminalBrok", "frmDisplayTerminalBrok")>
     <InlineData("mnuOptWriterBrok", "frmDisplayOptionBrok")>
+    <InlineData("mnuNormalDeviceBrok", "frmNormalDeviceBrok")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
