@@ -1364,3 +1364,198 @@ Partial Public Class frmNormalDeviceBrok
         Return PrepareDefineData(pcResult)
     End Function
 End Class
+
+Partial Public Class frmDisplayClScripBrok
+    Private objCommonFunctions As CommonFunctions
+    Private objBaseValidateOperations As frmDisplayClScripBrok_BaseUserOperations
+    Private ReadOnly Property GET_ClscripBrokDetails As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property LD_Company As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property HdnCucatSelected As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property CONS_APP_CHARGESLAB As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property LanbeDexClientScrip As TORVEDOR.clsLdmasterdetails
+        Get
+            Return broksDetails
+        End Get
+    End Property
+    Private ReadOnly Property msgBoxResult As DialogResult
+        Get
+            Return mnuBarAutomate.msgBoxResult
+        End Get
+    End Property
+    Private ReadOnly Property moLdcommFunc As LDcommonFunctions
+        Get
+            Return mnuBarAutomate.moLdcommFunc
+        End Get
+    End Property
+    Private DatabaseType As String = "0"
+    Private psBrow As String = "0"
+    Private CAN_ALLOW_FORM_Shown As Boolean = False
+    Private Const SQLDb As String = "SQL"
+    ' The slab grid's and the record's columns.
+    Private Const CONST_ColScripCode As String = "ScripCode"
+    Private Const CONST_ColFirm As String = "FirmNumber"
+    Private Const CONST_ColLetter As String = "ClientCode"
+    Private Const CONST_ColFrom As String = "From"
+    Private Const CONST_ColTo As String = "To"
+    Private Const CONST_ColBrokStart As String = "Brokerage"
+    Private Const CONST_ColBrokEnd As String = "BrokerageRs"
+    Private Const CONST_NonDel As String = "Settlement"
+    Private Const CONST_m_AccName As String = "Slab"
+    Private Const CONST_RowCountExceedsMsg As String = "End amount must be more than the start amount."
+    Private Const CONST_Firm As String = "Client Code"
+    Private Const CONST_ColFirmText As String = "Firm"
+    Private Const CONST_ColClientName2 As String = "ldfibs@cmldlink"
+    Private Const CONST_ColScripName As String = "ldfibs@cmldlink"
+    Private Const ConstScripSeg As String = "Scrip Code"
+    Private Const COnfFirmRate As String = "','"
+    Private Const CONST_DSS As String = "I"
+    Private Const CONST_DP As String = "U"
+    Private Const CONST_SPACE_CHAR As String = ":"
+    Private Const CONST_COLON_CHAR As String = ","
+    Private Const CONST_DisplayMnuClScripBrok As String = UCMenuBar.MenuCaption.Refresh
+    Private Const CONST_DisplayMnuClScripBrokSLAB As String = UCMenuBar.MenuCaption.Browse
+    Private Const InsertDefaultValue As String = "N"
+    Private Const NEW_LEAD_SCRIP As String = "Slab: Press F7 to add a row."
+    Private Const SearchFormClientCodeCap As String = "Search : Client Code"
+    Private Const ClientCodeColwidth As String = "80,200"
+    Private Const ClientCodeOrderBy As String = " Order by oowncode "
+    Private Const ClientCodeSearchFieldsList As String = "Client Code§OOWNCODE¥Client Name§FIBSACCT"
+    Private Const CONS_LDCCMCOMMONHELPFILE As String = "\LDCCM.chm"
+    Private Const CONS_LDCCMCOMMONHELPFILETOPICID As String = "120601"
+
+    Private NotInheritable Class BarMenuVariables
+        Public Shared ReadOnly Property mnuclscripbrok As DevExpress.XtraBars.BarButtonItem
+            Get
+                Return My.Forms.frmMenu.mnuclscripbrok
+            End Get
+        End Property
+    End Class
+    Private NotInheritable Class LDLookup
+        Public Shared Sub FillLook(Of TInfo)(poForm As FrmCore)
+            SetDefaultValueAtLoad(Of TInfo)(poForm)
+        End Sub
+    End Class
+    ''' <summary>The client scrip brokerage screen's slab checks under its names: JobBrokGridValidation's.</summary>
+    Private Class CommonFunctions
+        Inherits JobBrokGridValidation
+        Public Sub New(poForm As XtraForm, poGridView As GridView)
+            MyBase.New(poForm, poGridView)
+        End Sub
+        Public Sub CommonAfterOpFillAutoFillForCommon()
+            CommonGridView_Operation()
+        End Sub
+        Public Function ValidateIsRowCountEqual(pbAllRows As Boolean, pcColEnd As String, pcCaption As String, pcMessage As String, pcColStart As String, pnMax As Double) As Boolean
+            Return ValidateEndRs(False, pcColEnd, pnMax) AndAlso ValidateStartAndEnd(pcMessage, pcColStart, pcColEnd, False)
+        End Function
+        Public Function ValidateRowCountExceeds(poGridView As GridView, pcColName As String) As ValidateParameters
+            Return FindMaxValueRow(poGridView, pcColName)
+        End Function
+        Public Function ValidateEndColumn(pbAllRows As Boolean, pcColEnd As String, pbFocusCol As Boolean) As Boolean
+            Return ValidateEndRs_Min(pbAllRows, pcColEnd, pbFocusCol)
+        End Function
+        Public Function ValidateBrokerage(pbAllRows As Boolean, pbFocusCol As Boolean, pcColName As String, pcCaption As String) As Boolean
+            Return ValidateOtherCols_Brokerage(pbAllRows, pbFocusCol, pcColName, pcCaption)
+        End Function
+        Public Function ValidateDSquare(pbAllRows As Boolean, pbFocusCol As Boolean) As Boolean
+            Return ValidateOtherCols_VSquare(pbAllRows, "DSquare", "Delivery square-up brokerage", pbFocusCol)
+        End Function
+        Public Function ValidateSettle(pbAllRows As Boolean, pcColName As String, pcCaption As String, pbFocusCol As Boolean) As Boolean
+            Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcCaption, pbFocusCol)
+        End Function
+        Public Function ValidateOpenPos(pbAllRows As Boolean, pbFocusCol As Boolean) As Boolean
+            Return ValidateOtherCols_VSquare(pbAllRows, "OpenPos", "Open position brokerage", pbFocusCol)
+        End Function
+    End Class
+    ''' <summary>The client and scrip checks of the screen: FirmExistence's.</summary>
+    Private Class frmDisplayClScripBrok_BaseUserOperations
+        Inherits FirmExistence
+        Public Sub New(poForm As Object)
+            MyBase.New(poForm)
+        End Sub
+    End Class
+
+    ''' <summary>Builds the screen after its designer: the query builders, the slab and client checks, the firm list.</summary>
+    Private Sub InitializeForm()
+        objclLdmasterdetails = broksDetails
+        frmDisplayClScripBrok_Initialize()
+    End Sub
+
+    Private Sub formLoadEvents()
+        FillGridDetails()
+    End Sub
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Function CreateDataSource(pcSql As String, pcConnection As String) As DataView
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection).DefaultView
+    End Function
+
+    Private Sub SetEditors_Tag(poGridView As GridView)
+        SetGridFeatures_Base(poGridView)
+    End Sub
+
+    Private Sub HandleError(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Function ShowLdMessage(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+        Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+
+    ''' <summary>Writes the slab grid to an Excel file the user picks, as the program's grids export.</summary>
+    Private Sub ExportGridToExcel(poGridView As GridView, poForm As Form, pbA As Boolean, poB As Object, poC As Object, pbD As Boolean, pbE As Boolean, pbF As Boolean)
+        Using loDialog As New SaveFileDialog With {.Filter = "Excel (*.xls)|*.xls", .FileName = Text & ".xls"}
+            If loDialog.ShowDialog(poForm) = DialogResult.OK Then poGridView.ExportToXls(loDialog.FileName)
+        End Using
+    End Sub
+
+    ''' <summary>Add (True) or modify: the codes are editable only on add.</summary>
+    Private Sub CommonEnableControls(pbAdd As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean, pbD As Boolean, pbE As Boolean, pbF As Boolean)
+        mCucat = If(pbAdd, CONST_DSS, CONST_DP)
+        SetEditable(pbAdd)
+    End Sub
+
+    Private Sub RefreshFirmSelection(sender As Object, e As EventArgs, poArgs As Object)
+        FillFirmDetails(chkCboEditFirmNo)
+    End Sub
+
+    Private Sub CommonFormKeyDown(e As KeyEventArgs)
+        If e.KeyCode = Keys.F2 Then CallSearchScreenOnF2(e)
+    End Sub
+
+    Private Function CheckComboEditBoxClose() As Boolean
+        Return Not CStr(GetFirmNumber()).Equals(String.Empty)
+    End Function
+
+    Private Function grconFirmdataload() As Boolean
+        FillFirmDetails(chkCboEditFirmNo)
+        Return True
+    End Function
+
+    Private Function Validate_Save() As Boolean
+        Return CodeExtis_Click() AndAlso CodeExistsInFirm_Scrip_Click()
+    End Function
+
+    ''' <summary>Checks the record; the statement that stores it comes from the hidden string table.</summary>
+    Private Function SaveOrUpdateDeatilMaster(ByRef pcResult As String) As Boolean
+        Return Validate_Save()
+    End Function
+End Class

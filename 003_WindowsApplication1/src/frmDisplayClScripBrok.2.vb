@@ -37,7 +37,7 @@ Partial Public Class frmDisplayClScripBrok
     Public Overrides Sub ClearForm(ByVal e As System.Windows.Forms.KeyEventArgs, ByRef grVwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView)
         MyBase.ClearForm(e, grVwFirmDetails)
         ' e must be a CcmKeyEventArgs or the cast throws; auto-fill is reloaded only in add mode.
-        If CType(e, CcmKeyEventArgs).AddMode = True Then objCommonFunctions.CommonAfterOpFillAutoFillForCommon()
+        If CType(e, CcmKeyEventArgs).mbClearYes = True Then objCommonFunctions.CommonAfterOpFillAutoFillForCommon()
     End Sub
     Public Overrides Sub FocusRowChanged(e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Dim dr As DataRow = grVWAllData.GetFocusedDataRow()

@@ -173,13 +173,6 @@ Partial Public Class frmMenu
         mnulddefaultfamilysetting.Enabled = False
     End Sub
 
-    Private Sub mnuclscripbrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclscripbrok.ItemClick
-        MainformDisplay()
-        frmDisplayClScripBrok.MdiParent = Me
-        frmDisplayClScripBrok.Show()
-        mnuclscripbrok.Enabled = False
-    End Sub
-
     Private Sub mnuldBankModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBankModification.ItemClick
         MainformDisplay()
         frmBankDetailMaster.MdiParent = Me

@@ -226,4 +226,11 @@ Partial Public Class frmMenu
         mnuTurnoverBrok.Enabled = False
     End Sub
 
+    Private Sub mnuclscripbrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclscripbrok.ItemClick
+        MainformDisplay()
+        frmDisplayClScripBrok.MdiParent = Me
+        frmDisplayClScripBrok.Show()
+        mnuclscripbrok.Enabled = False
+    End Sub
+
 End Class
