@@ -367,11 +367,124 @@ Class CommonFrmFunc
         Return FindMaxValueRow(poGridView, If(pcColName = String.Empty, "End", pcColName))
     End Function
 End Class
+''' <summary>The option brokerage screen's F2 search in its slab grid: the firm's scrips, as FirmExistence finds them.</summary>
 Class SearchAssignHelper
+    Inherits FirmExistence
+    Private ReadOnly moGridView As GridView
+    Public Sub New(poForm As Object, poGridView As GridView)
+        MyBase.New(poForm)
+        moGridView = poGridView
+    End Sub
+    Public Sub LookupSearch(e As KeyEventArgs)
+        If e.KeyCode <> Keys.F2 OrElse moGridView.FocusedColumn Is Nothing Then Return
+        ScripSearch(moGridView.FocusedColumn.FieldName, moGridView.FocusedColumn.FieldName, moGridView)
+    End Sub
+End Class
+
+''' <summary>The option brokerage screen's slab checks and new rows under its names: JobBrokGridValidation's.</summary>
+Class LdGridRowUpDownHelper
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Sub AddOptionRows()
+        CommonGridView_Operation()
+    End Sub
+    Public Function ValidateLastRow(pbAllRows As Boolean, pcColEnd As String, pbFocusCol As Boolean) As Boolean
+        Return ValidateEndRs_Min(pbAllRows, pcColEnd, pbFocusCol)
+    End Function
+    Public Function ValidateNumeric(pcCaption As String, pcColStart As String, pcColEnd As String, pbAllRows As Boolean) As Boolean
+        Return ValidateStartAndEnd(pcCaption & ": the end amount must be more than the start amount.", pcColStart, pcColEnd, pbAllRows)
+    End Function
+    Public Function ValidateMaxValue(pbAllRows As Boolean, pnMax As Double, pcColEnd As String) As Boolean
+        Return ValidateEndRs_Max_OnSave(pbAllRows, pnMax, pcColEnd)
+    End Function
+    Public Function CheckPercentage(pbAllRows As Boolean, pbFocusCol As Boolean, pcColName As String, pcCaption As String) As Boolean
+        Return ValidateOtherCols_Brokerage(pbAllRows, pbFocusCol, pcColName, pcCaption)
+    End Function
+    Public Function ValidateForeignKeys(pbAllRows As Boolean, pcStartCaption As String, pcEndCaption As String, pcColStart As String, pcColEnd As String, pnMax As Double) As Boolean
+        Return ValidateEndRs(False, pcColEnd, pnMax) AndAlso ValidateStartAndEnd(pcEndCaption & " must be more than " & pcStartCaption & ".", pcColStart, pcColEnd, False)
+    End Function
+    Public Function GetMyParam(poGridView As GridView, pcColEnd As String) As ValidateParameters
+        Return FindMaxValueRow(poGridView, pcColEnd)
+    End Function
+End Class
+
+''' <summary>
+''' The transaction service the option brokerage screen saves through (ExecTransaction with
+''' OPTIONBROKER_INSERT) is another program's server and no part of this one: each call answers that
+''' it is not served.
+''' </summary>
+Class OptionBrokerageService
+    Public Function ExecTransaction(pcCommand As String, parParams As ArrayList, pcSession As String, pcConnection As String, pcServer As String, pnMode As Integer) As String
+        Return "98Error: the service " & pcCommand & " is not part of this program"
+    End Function
 End Class
 Class clsOperationRole
 End Class
+''' <summary>The terminal brokerage screen's slab checks under its names: JobBrokGridValidation's.</summary>
 Class Validator
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Function IsValidScripValueEdit(pbAllRows As Boolean, pcColName As String, pbFocusCol As Boolean) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcColName, pbFocusCol)
+    End Function
+    Public Function ValidateTextBoxLostFocus(pcCaption As String, pcMessage As String, pcColName As String, pbAllRows As Boolean) As Boolean
+        Return ValidateEndRs_Min(pbAllRows, pcColName, True)
+    End Function
+    Public Function ValidateRange(pbAllRows As Boolean, pnMax As Double, pcColName As String) As Boolean
+        Return ValidateEndRs_Max_OnSave(pbAllRows, pnMax, pcColName)
+    End Function
+    Public Function ValidateSpecialChars(pbAllRows As Boolean, pbFocusCol As Boolean, pnMessage As Integer, pcColName As String) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcColName, pbFocusCol)
+    End Function
+    Public Sub DevExpressGrGridKeyDown(e As KeyEventArgs)
+        If e.KeyCode = Keys.Delete Then RemoveRowFromGrid(e)
+    End Sub
+End Class
+
+''' <summary>The terminal brokerage screen's slab-row operations under its names: JobBrokGridValidation's.</summary>
+Class LdApplicationHelpers
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Sub ClearGridForCopy()
+        CommonGridView_Operation()
+    End Sub
+    Public Function ExitCellCheck(pbAllRows As Boolean, pcColName As String, pbFocusCol As Boolean) As Boolean
+        Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcColName, pbFocusCol)
+    End Function
+    Public Sub EnterCellCheck(pbAllRows As Boolean, pbFocusCol As Boolean, pcColName As String, poNonEditColumns As Object)
+        ValidateOtherCols_VSquare(pbAllRows, pcColName, pcColName, pbFocusCol)
+    End Sub
+    ''' <summary>On the last row a new slab row follows, starting just above the last row's end.</summary>
+    Public Sub AddNewRowIfLastRow(poNonEditColumns As Object, pcColStart As String, pcColEnd As String, pbFocusCol As Boolean)
+        If mGridview.FocusedRowHandle <> mGridview.RowCount - 1 Then Return
+        Dim loTable As DataTable = TryCast(mGridview.DataSource, DataView)?.Table
+        If loTable Is Nothing Then Return
+        Dim loRow As DataRow = loTable.NewRow()
+        loRow(pcColStart) = Val(mGridview.GetRowCellValue(mGridview.FocusedRowHandle, pcColEnd)) + 0.01
+        loTable.Rows.Add(loRow)
+    End Sub
+    Public Function ValidateGridRecords(pbAllRows As Boolean, pcA As String, pcB As String, pcColStart As String, pcColEnd As String, pnMax As Double) As Boolean
+        Return ValidateEndRs(pbAllRows, pcColEnd, pnMax)
+    End Function
+    Public Function GetCurrentRowValues(poGridView As GridView, poNonEditColumns As Object) As ValidateParameters
+        Return FindMaxValueRow(poGridView, "BrokFirm")
+    End Function
+End Class
+
+''' <summary>
+''' The service the terminal brokerage screen saves through (LdError with DisplayDesktopTerminalBrok) is
+''' another program's server and no part of this one: each call answers that it is not served.
+''' </summary>
+Class TerminalBrokerageService
+    Public Function Send(pcCommand As String, parInputs As ArrayList, pcDatabase As String, pcServers As String, pcServer As String, pnMode As Integer) As String
+        Return "98Error: the service " & pcCommand & " is not part of this program"
+    End Function
 End Class
 Class clsLdTerminal
 End Class
@@ -519,6 +632,41 @@ Class SchemaResult
     End Function
     Public Overrides Function ToString() As String
         Return mcText
+    End Function
+End Class
+
+''' <summary>The normal device brokerage screen's slab grid operations: locking it after an operation.</summary>
+Class LDCommon
+    Inherits JobBrokGridValidation
+    Public Sub New(poForm As XtraForm, poGridView As GridView)
+        MyBase.New(poForm, poGridView)
+    End Sub
+    Public Sub ToggleControls()
+        CommonGridView_Operation()
+    End Sub
+End Class
+
+''' <summary>The normal device brokerage screen's code check: its code column in the brokerage master.</summary>
+Class LdPeriodMapping
+    Public Sub New(poForm As Form)
+    End Sub
+    Public Function GetPropertyValue(pcPrefix As String, pcSuffix As String) As String
+        Return pcPrefix & "BrokCode" & pcSuffix
+    End Function
+End Class
+
+''' <summary>
+''' The gateway the normal device brokerage screen sends its record and device list through
+''' (SessionClientTcpMaster) is another program's server and no part of this one: each call answers that
+''' it is not served.
+''' </summary>
+Class DeviceGatewayClient
+    Public Function SendParamtoGateService(pcCommand As String, parParams As ArrayList, pcAddress As String, pnPort As Integer, pcWeb As String, pnMode As Long) As String
+        Return "98Error: the gateway service " & pcCommand & " is not part of this program"
+    End Function
+    Public Function PureIpMessageTransmitter(pcMessage As String, pcAddress As String, pnPort As Integer, pcWeb As String, ByRef pcError As String, pbAsync As Boolean) As DataTable
+        pcError = "The gateway service is not part of this program"
+        Return New DataTable()
     End Function
 End Class
 

@@ -19,13 +19,6 @@ Partial Public Class frmMenu
         mnunsdlcharges.Enabled = False
     End Sub
 
-    Private Sub mnuOptWriterBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOptWriterBrok.ItemClick
-        MainformDisplay()
-        frmDisplayOptionBrok.MdiParent = Me
-        frmDisplayOptionBrok.Show()
-        mnuOptWriterBrok.Enabled = False
-    End Sub
-
     Private Sub mnucytevoaudit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucytevoaudit.ItemClick
         frmAuditBrokerage.MdiParent = Me
         frmAuditBrokerage.Show()
@@ -77,17 +70,6 @@ Partial Public Class frmMenu
         mnumodificationLet.Enabled = False
         mnuRptRENRIZALet.Enabled = False
         frmComRptLet.Show()
-    End Sub
-
-    Private Sub mnuTerminalBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTerminalBrok.ItemClick
-        MainformDisplay()
-        ' Both shared flags are cleared for the same reason before the plain menu path opens the
-        ' form.
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayTerminalBrok.MdiParent = Me
-        frmDisplayTerminalBrok.Show()
-        mnuTerminalBrok.Enabled = False
     End Sub
 
     Private Sub mnukraexportincdslformat_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnukraexportincdslformat.ItemClick

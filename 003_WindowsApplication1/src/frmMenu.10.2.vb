@@ -60,6 +60,24 @@ Partial Public Class frmMenu
         mnuExtraChargeMast.Enabled = False
     End Sub
 
+    Private Sub mnuTerminalBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTerminalBrok.ItemClick
+        MainformDisplay()
+        ' Both shared flags are cleared for the same reason before the plain menu path opens the
+        ' form.
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayTerminalBrok.MdiParent = Me
+        frmDisplayTerminalBrok.Show()
+        mnuTerminalBrok.Enabled = False
+    End Sub
+
+    Private Sub mnuOptWriterBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOptWriterBrok.ItemClick
+        MainformDisplay()
+        frmDisplayOptionBrok.MdiParent = Me
+        frmDisplayOptionBrok.Show()
+        mnuOptWriterBrok.Enabled = False
+    End Sub
+
 
     Private Sub mnucheckupdates_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucheckupdates.ItemClick
         MainformDisplay()

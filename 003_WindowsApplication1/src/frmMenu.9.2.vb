@@ -323,6 +323,13 @@ Partial Public Class frmMenu
         mnuTurnoverBrok.Enabled = False
     End Sub
 
+    Private Sub mnuclscripbrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclscripbrok.ItemClick
+        MainformDisplay()
+        frmDisplayClScripBrok.MdiParent = Me
+        frmDisplayClScripBrok.Show()
+        mnuclscripbrok.Enabled = False
+    End Sub
+
     Private Sub mnujrgJVTransfer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnujrgJVTransfer.ItemClick
 
         ' These screens use the shared default form instance. The menu item is disabled after
