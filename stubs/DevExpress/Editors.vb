@@ -924,11 +924,11 @@ Namespace DevExpress.XtraEditors
             Return String.Join(Properties.SeparatorChar & " ", Properties.Items.Where(Function(i) i.Checked).Select(Function(i) Convert.ToString(i.Value)))
         End Function
 
-        ''' <summary>Checks the items whose values the text names.</summary>
+        ''' <summary>Checks the items whose values, or the texts they show, the text names.</summary>
         Private Sub CheckFrom(value As Object)
             Dim names = Convert.ToString(value).Split(Properties.SeparatorChar).Select(Function(s) s.Trim()).ToList()
             For Each it In Properties.Items
-                it.Checked = names.Contains(Convert.ToString(it.Value).Trim())
+                it.Checked = names.Contains(Convert.ToString(it.Value).Trim()) OrElse names.Contains(it.ToString().Trim())
             Next
         End Sub
 

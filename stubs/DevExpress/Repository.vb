@@ -520,8 +520,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Items As New CheckedListBoxItemCollection
         Public Property SeparatorChar As Char = ","c
         Public Property SelectAllItemVisible As Boolean = True
-        Public Property DisplayMember As String = ""
-        Public Property ValueMember As String = ""
+        Private _displayMember As String = ""
+        Private _valueMember As String = ""
         Public Property DropDownRows As Integer = 7
         Public Property IncrementalSearch As Boolean
         Public Property ShowButtons As Boolean = True
@@ -534,18 +534,44 @@ Namespace DevExpress.XtraEditors.Repository
             End Get
             Set(value As Object)
                 _dataSource = value
-                Items.Clear()
-                Dim rows = ListSource.GetList(value)
-                If rows IsNot Nothing Then
-                    For Each r In rows
-                        Dim v = ListSource.GetValue(r, If(ValueMember <> "", ValueMember, DisplayMember))
-                        Dim d = ListSource.GetValue(r, If(DisplayMember <> "", DisplayMember, ValueMember))
-                        Items.Add(New CheckedListBoxItem(v, Convert.ToString(d)))
-                    Next
-                End If
-                OnChanged()
+                FillItems()
             End Set
         End Property
+
+        ''' <summary>The field shown for each item; the items of a data source take it when it is set after the source.</summary>
+        Public Property DisplayMember As String
+            Get
+                Return _displayMember
+            End Get
+            Set(value As String)
+                _displayMember = value
+                If _dataSource IsNot Nothing Then FillItems()
+            End Set
+        End Property
+
+        ''' <summary>The field each item stands for; the items of a data source take it when it is set after the source.</summary>
+        Public Property ValueMember As String
+            Get
+                Return _valueMember
+            End Get
+            Set(value As String)
+                _valueMember = value
+                If _dataSource IsNot Nothing Then FillItems()
+            End Set
+        End Property
+
+        Private Sub FillItems()
+            Items.Clear()
+            Dim rows = ListSource.GetList(_dataSource)
+            If rows IsNot Nothing Then
+                For Each r In rows
+                    Dim v = ListSource.GetValue(r, If(ValueMember <> "", ValueMember, DisplayMember))
+                    Dim d = ListSource.GetValue(r, If(DisplayMember <> "", DisplayMember, ValueMember))
+                    Items.Add(New CheckedListBoxItem(v, Convert.ToString(d)))
+                Next
+            End If
+            OnChanged()
+        End Sub
 
         Public Function GetCheckedItems() As Object
             Return String.Join(SeparatorChar & " ", Items.Where(Function(i) i.Checked).Select(Function(i) Convert.ToString(i.Value)))

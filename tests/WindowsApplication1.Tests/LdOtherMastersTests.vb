@@ -70,7 +70,11 @@ Public Class LdOtherMastersTests
 
     ''' <summary>Clicks the screen's toolbar button with this name (LDToolBar names each button by its caption).</summary>
     Private Shared Function Toolbar(screen As Form, manager As String, name As String, ParamArray answers As String()) As List(Of String)
-        Dim bar = CType(Member(screen, manager), DevExpress.XtraBars.BarManager)
+        Return Toolbar(CType(Member(screen, manager), DevExpress.XtraBars.BarManager), name, answers)
+    End Function
+
+    ''' <summary>Clicks the toolbar button with this name on this bar manager (for the screens built on FrmCore, their menu bar's).</summary>
+    Private Shared Function Toolbar(bar As DevExpress.XtraBars.BarManager, name As String, ParamArray answers As String()) As List(Of String)
         Return Answering(Sub()
                              bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
                              Application.DoEvents()
@@ -215,6 +219,31 @@ Public Class LdOtherMastersTests
 
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
             Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.billprefix")))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CategoryMasterAddsAndEditsACategoryForAFirm()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuLdCategoryMaster", Nothing)
+            Dim bar As DevExpress.XtraBars.BarManager = Member(Member(screen, "mnuBarAutomate"), "brMainMenu")
+            Toolbar(bar, "Add")
+            Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Member(screen, "ctxtCategoryCode").Text = "C1"
+            Member(screen, "ctxtSubCategoryCode").Text = "S1"
+            Member(screen, "ctxtSchemeCode").Text = "SC1"
+            Member(screen, "ctxtDescp").Text = "Category one"
+            Dim saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from tblcategorymaster where cfirmnumber = '1' and ccategorycode = 'C1' and csubcategorycode = 'S1' and cscheme = 'SC1' and ccategorydescription = 'Category one'")), String.Join(" | ", saved))
+            Assert.Equal("C1", Member(screen, "ctxtCategoryCode").Text)
+
+            Toolbar(bar, "Edit")
+            Member(screen, "ctxtDescp").Text = "Category uno"
+            saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True("Category uno" = CStr(Scalar("select max(ccategorydescription) from tblcategorymaster where ccategorycode = 'C1'")), String.Join(" | ", saved))
         Finally
             CloseAll(menu)
         End Try
