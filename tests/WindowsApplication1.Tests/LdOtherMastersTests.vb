@@ -248,4 +248,28 @@ Public Class LdOtherMastersTests
             CloseAll(menu)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ChequeBookMasterAddsAndEditsABanksBook()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuLdChequeBookMaster", Nothing)
+            Dim bar As DevExpress.XtraBars.BarManager = Member(Member(screen, "mnuBarAutomate"), "brMainMenu")
+            Toolbar(bar, "Add")
+            Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Member(screen, "ctxtBankCode").Text = "HDFC01"
+            Member(screen, "ntxtBookNo").Text = "1"
+            Member(screen, "ntxtStartCheque").Text = "100001"
+            Member(screen, "ntxtEndCheque").Text = "100050"
+            Dim saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from tblchqbook where cfirmnumber = '1' and cbankcode = 'HDFC01' and nbooknumber = 1 and nstartchequeno = 100001 and nendchequeno = 100050")), String.Join(" | ", saved))
+
+            Toolbar(bar, "Edit")
+            Member(screen, "ntxtEndCheque").Text = "100060"
+            saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True(100060 = CDec(Scalar("select max(nendchequeno) from tblchqbook where cbankcode = 'HDFC01'")), String.Join(" | ", saved))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
 End Class
