@@ -272,4 +272,31 @@ Public Class LdOtherMastersTests
             CloseAll(menu)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AmlProfileMasterAddsAProfileForAFirmAndDeletesIt()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuAMLMasterProfile", Nothing)
+            Assert.Equal("1", Member(screen, "cTxtAMCProfileCode").Text)
+            Toolbar(screen, "LDBarManager", "Add")
+            Member(screen, "CmbFirmNumber").EditValue = "1"
+            Member(screen, "cTxtAMCProfileCode").Text = "5"
+            Member(screen, "cTxtDailyJobbing").Text = "1000"
+            Member(screen, "cTxtTotalReceipt").Text = "50"
+            Member(screen, "cTxtDailyReceipt").Text = "60"
+            Member(screen, "cTxtTotalPaymets").Text = "50"
+            Member(screen, "cTxtDailyPayment").Text = "5"
+            Assert.Contains(Toolbar(screen, "LDBarManager", "Save", "Yes", "OK"), Function(m) m.EndsWith("Daily Receipt Cheque cannot be Greater than Total Receipt in a year."))
+            Member(screen, "cTxtDailyReceipt").Text = "5"
+            Dim saved = Toolbar(screen, "LDBarManager", "Save", "Yes", "OK")
+            Assert.True(1000 = CDec(Scalar("select coalesce(max(ndailyjobbingturnover), 0) from tblamlmaster where namlprofilecode = 5 and cfirmnumber = '1'")), String.Join(" | ", saved))
+            Assert.Equal("5", Member(screen, "cTxtAMCProfileCode").Text)
+
+            saved = Toolbar(screen, "LDBarManager", "Delete", "Yes", "OK")
+            Assert.True(0L = CLng(Scalar("select count(*) from tblamlmaster where namlprofilecode = 5")), String.Join(" | ", saved))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
 End Class
