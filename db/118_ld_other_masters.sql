@@ -232,3 +232,26 @@ CREATE TABLE IF NOT EXISTS zensatro.tblopenbal (
     cfirmnumber varchar(10), caccountcode varchar(20), cexchcode varchar(10), cbranch varchar(20), nproductcode numeric,
     nsubproductcode numeric, nopening numeric(18, 2), cdebitcredit varchar(10)
 );
+
+-- Investor Group Master: each firm's investor groups, which the client master's LD page looks up (deleted 'No').
+CREATE TABLE IF NOT EXISTS zensatro.access_detail_mast (
+    firm_code varchar(10), detail_code varchar(10), detail_name varchar(100), deleted varchar(3) DEFAULT 'No'
+);
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldinvestorgroupmast(OUT oresult varchar, IN icuact varchar, IN icfirmcode varchar,
+    IN icdetailcode varchar, IN icdetailname varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.access_detail_mast WHERE firm_code = icfirmcode AND detail_code = icdetailcode AND deleted = 'No') THEN
+      oresult := '01Group ID already exists for this Firm';
+      RETURN;
+    END IF;
+    INSERT INTO zensatro.access_detail_mast VALUES (icfirmcode, icdetailcode, icdetailname, 'No');
+    oresult := '99Investor Group Saved';
+  ELSIF icuact = 'D' THEN
+    UPDATE zensatro.access_detail_mast SET deleted = 'Yes' WHERE firm_code = icfirmcode AND detail_code = icdetailcode;
+    oresult := '99Investor Group Deleted';
+  ELSE
+    oresult := '01Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;

@@ -372,13 +372,6 @@ Partial Public Class frmMenu
         mnuNeatTerminalRegistration.Enabled = False
     End Sub
 
-    Private Sub mnuLdInvestorGroup_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdInvestorGroup.ItemClick
-        MainformDisplay()
-        frmLDInvestorGroupMast.MdiParent = Me
-        frmLDInvestorGroupMast.Show()
-        mnuLdInvestorGroup.Enabled = False
-    End Sub
-
     Private Sub mnuLDPledgeeMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDPledgeeMast.ItemClick
         MainformDisplay()
         frmLDPledgeeMaster.MdiParent = Me

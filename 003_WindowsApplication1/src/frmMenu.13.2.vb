@@ -78,4 +78,11 @@ Partial Public Class frmMenu
         mnuOpeningBalance.Enabled = False
     End Sub
 
+    Private Sub mnuLdInvestorGroup_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdInvestorGroup.ItemClick
+        MainformDisplay()
+        frmLDInvestorGroupMast.MdiParent = Me
+        frmLDInvestorGroupMast.Show()
+        mnuLdInvestorGroup.Enabled = False
+    End Sub
+
 End Class

@@ -97,7 +97,7 @@ Public Class LdOtherMastersTests
             f.Dispose()
         Next
         For Each item In {"mnuLdCategoryMaster", "mnuLdChequeBookMaster", "mnuCommoditymaster", "mnuLDcustodianmast", "mnuldPrefixNumbermast",
-                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance"}
+                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup"}
             CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
         Next
     End Sub
@@ -295,6 +295,29 @@ Public Class LdOtherMastersTests
 
             saved = Toolbar(screen, "LDBarManager", "Delete", "Yes", "OK")
             Assert.True(0L = CLng(Scalar("select count(*) from tblamlmaster where namlprofilecode = 5")), String.Join(" | ", saved))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InvestorGroupMasterAddsAndDeletesAFirmsGroup()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Open(menu, "mnuLdInvestorGroup", shown)
+            Assert.True(screen.GetType().Name = "frmLDInvestorGroupMast" AndAlso shown.Count = 0, String.Join(" | ", shown))
+            Toolbar(screen, "brMainMenu", "Add")
+            Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Firm cannot be left blank"))
+            Member(screen, "leFirm").EditValue = "1"
+            Member(screen, "ctxtGroupId").Text = "G1"
+            Member(screen, "ctxtGroupName").Text = "HNI CLIENTS"
+            Dim saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from access_detail_mast where firm_code = '1' and detail_code = 'G1' and detail_name = 'HNI CLIENTS' and deleted = 'No'")), String.Join(" | ", saved))
+            Assert.Equal("G1", Member(screen, "ctxtGroupId").Text)
+
+            Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
+            Assert.Equal(0L, CLng(Scalar("select count(*) from access_detail_mast where deleted = 'No'")))
         Finally
             CloseAll(menu)
         End Try
