@@ -255,3 +255,4 @@ BEGIN
     oresult := '01Unknown action ' || coalesce(icuact, '');
   END IF;
 END $$;
+INSERT INTO zensatro.tblproduct VALUES ('1', 1, 'EQUITY');

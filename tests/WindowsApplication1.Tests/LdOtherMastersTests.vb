@@ -322,4 +322,21 @@ Public Class LdOtherMastersTests
             CloseAll(menu)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub OpeningBalanceListsAFirmsAccountsForAnExchangeAndBranch()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuOpeningBalance", Nothing)
+            Member(screen, "ChkcmbFirm").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "NSE"
+            Member(screen, "LeBranch").EditValue = "HO"
+            Dim shown = Answering(Sub() CType(Member(screen, "BtnRefresh1"), DevExpress.XtraEditors.SimpleButton).PerformClick(), "OK")
+            Dim rows = CType(Member(screen, "grConOpeningBalance"), DevExpress.XtraGrid.GridControl).DataSource
+            Assert.True(rows IsNot Nothing AndAlso CType(rows, DataTable).Rows.Count = 2, String.Join(" | ", shown))
+            Assert.Equal({"HDFC BANK CURRENT ACCOUNT", "TERMINAL ONE"}, CType(rows, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Account Name"))).OrderBy(Function(s) s).ToArray())
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
 End Class
