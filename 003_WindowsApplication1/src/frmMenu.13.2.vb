@@ -22,6 +22,55 @@ Partial Public Class frmMenu
         mnuTradingMemberDetails.Enabled = False
     End Sub
 
+
+    Private Sub mnucdslpledgeemaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucdslpledgeemaster.ItemClick
+        MainformDisplay()
+        frmPledgePreference.MdiParent = Me
+        ' The CDSL and NSDL pledgee items share the default instance of frmPledgePreference and
+        ' pass 2 and 3. No handler in this file sets 1.
+        frmPledgePreference.nPledgeindex = 2
+        frmPledgePreference.Show()
+        mnucdslpledgeemaster.Enabled = False
+    End Sub
+
+    Private Sub mnunsdlpledgeemaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlpledgeemaster.ItemClick
+        MainformDisplay()
+        frmPledgePreference.MdiParent = Me
+        ' This shares the form object with the CDSL pledgee item, so whichever index was set last
+        ' is the one the form holds.
+        frmPledgePreference.nPledgeindex = 3
+        frmPledgePreference.Show()
+        mnunsdlpledgeemaster.Enabled = False
+    End Sub
+    Private Sub mnuCTCLTermMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCTCLTermMast.ItemClick
+        MainformDisplay()
+        ' A form cannot be both an MDI container and an MDI child. Setting MdiParent while
+        ' IsMdiContainer is True throws ArgumentException, so IsMdiContainer has to be cleared
+        ' first.
+        FrmLDGCTCLTerminalMast.IsMdiContainer = False
+        FrmLDGCTCLTerminalMast.MdiParent = Me
+        FrmLDGCTCLTerminalMast.Show()
+        mnuCTCLTermMast.Enabled = False
+
+    End Sub
+
+    Private Sub mnuNeatTerminalRegistration_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNeatTerminalRegistration.ItemClick
+        MainformDisplay()
+        FrmNeatTerminalRegistration.MdiParent = Me
+        FrmNeatTerminalRegistration.Show()
+        mnuNeatTerminalRegistration.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' The method name does not match the item. The Handles clause binds it to mnuldBulkBrokUpdate.
+    ''' </summary>
+    Private Sub mnuldclbrokchangefile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBulkBrokUpdate.ItemClick
+        MainformDisplay()
+        frmLDBulkBrokUpdate.MdiParent = Me
+        frmLDBulkBrokUpdate.Show()
+        mnuldBulkBrokUpdate.Enabled = False
+    End Sub
+
     Private Sub mnuLDRiskProfileMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDRiskProfileMaster.ItemClick
         MainformDisplay()
         frmLDRiskProfileMast.MdiParent = Me

@@ -171,6 +171,21 @@ Partial Public Class frmMenu
         ntmcount = 0
     End Sub
 
+    Private Sub mnuErrorLog_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuErrorLog.ItemClick
+        Dim lsrole As String = "ErrorLog"
+        Dim lsmenu As String = ""
+        Dim llret As Boolean
+        ' An empty menu caption is passed here.
+        llret = Checkrole(lsrole, lsmenu)
+        If llret = False Then
+            Exit Sub
+        End If
+        MainformDisplay()
+        frmErrorLog.MdiParent = Me
+        frmErrorLog.Show()
+        mnuErrorLog.Enabled = False
+    End Sub
+
     Private Sub mnuCouriermast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCouriermast.ItemClick
 
         MainformDisplay()
@@ -188,6 +203,95 @@ Partial Public Class frmMenu
         frmDisplayCarrybrok.MdiParent = Me
         frmDisplayCarrybrok.Show()
         mnucarryBrok.Enabled = False
+    End Sub
+
+
+    Private Sub mnuhelpupdates_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuhelpupdates.ItemClick
+
+        ' This item is not disabled, so a repeated click calls Show on the same instance again.
+        MainformDisplay()
+        frmreleasenote.MdiParent = Me
+        frmreleasenote.Show()
+    End Sub
+    Private Sub mnuldbranchmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbranchmaster.ItemClick
+        MainformDisplay()
+
+        frmLDBranchmaster.MdiParent = Me
+        frmLDBranchmaster.Show()
+        mnuldbranchmaster.Enabled = False
+
+    End Sub
+
+    Private Sub mnuConScripBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuConScripBrok.ItemClick
+        MainformDisplay()
+        ' Only the slab-verify flag is cleared here; mbCalledFromClient keeps its current value.
+        mbCalledFrombrokslabverify = False
+        frmDisplayConScripBrok.MdiParent = Me
+        frmDisplayConScripBrok.Show()
+        mnuConScripBrok.Enabled = False
+    End Sub
+
+    Private Sub mnuDelBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDelBrok.ItemClick
+        MainformDisplay()
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayDelbrok.MdiParent = Me
+        frmDisplayDelbrok.Show()
+        mnuDelBrok.Enabled = False
+    End Sub
+
+    Private Sub mnuJobBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJobBrok.ItemClick
+        MainformDisplay()
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayJobBrok.MdiParent = Me
+        frmDisplayJobBrok.Show()
+        mnuJobBrok.Enabled = False
+    End Sub
+
+    Private Sub mnuTurnoverBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTurnoverBrok.ItemClick
+        MainformDisplay()
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayTurnover.MdiParent = Me
+        frmDisplayTurnover.Show()
+        mnuTurnoverBrok.Enabled = False
+    End Sub
+
+    Private Sub mnujrgJVTransfer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnujrgJVTransfer.ItemClick
+
+        ' These screens use the shared default form instance. The menu item is disabled after
+        ' Show, so the same instance is not shown again while it is open.
+        MainformDisplay()
+        frmLDJVTransfer.MdiParent = Me
+        frmLDJVTransfer.Show()
+        mnujrgJVTransfer.Enabled = False
+
+    End Sub
+
+    Private Sub mnuldregion_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldregion.ItemClick
+        MainformDisplay()
+
+        frmLDRegionmaster.MdiParent = Me
+        frmLDRegionmaster.Show()
+        mnuldregion.Enabled = False
+    End Sub
+
+    Private Sub mnuldteamleader_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldteamleader.ItemClick
+
+        MainformDisplay()
+        frmLdTeamleader.MdiParent = Me
+        frmLdTeamleader.Show()
+        mnuldteamleader.Enabled = False
+    End Sub
+
+    Private Sub mnuldbankmaster_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldbankmaster.ItemClick
+
+        MainformDisplay()
+        frmLDBankMaster.MdiParent = Me
+        frmLDBankMaster.Show()
+        mnuldbankmaster.Enabled = False
+
     End Sub
 
 End Class

@@ -59,12 +59,6 @@ Partial Public Class frmMenu
         mnuCddModification.Enabled = False
     End Sub
 
-    Private Sub mnuCIPScoreBranchMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCIPScoreBranchMaster.ItemClick
-        frmcipscorebranchmaster.MdiParent = Me
-        frmcipscorebranchmaster.Show()
-        mnuCIPScoreBranchMaster.Enabled = False
-    End Sub
-
     Private Sub mnuDatamissmatchReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDatamissmatchReport.ItemClick
         FrmDatamismatchReport.MdiParent = Me
         FrmDatamismatchReport.Show()
@@ -127,12 +121,6 @@ Partial Public Class frmMenu
         mnucvlkradetails.Enabled = False
     End Sub
 
-    Private Sub mnuBrokSchemeMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokSchemeMaster.ItemClick
-        frmBrokschemeMaster.MdiParent = Me
-        frmBrokschemeMaster.Show()
-        mnuBrokSchemeMaster.Enabled = False
-    End Sub
-
     Private Sub mnuJVfileExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJVfileExport.ItemClick
         Dim pnAction As String = "JVFileExport"
         Dim pnReason As String = ""
@@ -157,18 +145,6 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "Import Bulk UID Details"
         frmImpData.Show()
         mnuImportBulkUID.Enabled = False
-    End Sub
-
-    Private Sub mnuMyExcel_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuMyExcel.ItemClick
-        ' The spreadsheet form is created fresh on every click instead of using a default
-        ' instance.
-        Dim oExcel As FrmSpreadSheet
-        oExcel = New FrmSpreadSheet
-        oExcel.Text = "My Excel"
-        ' ShowDialog blocks this handler until the spreadsheet is closed, so the item needs no
-        ' disabling. A modal form cannot be an MDI child, which is why MdiParent is never set
-        ' here.
-        oExcel.ShowDialog(Me)
     End Sub
 
     Private Sub mnuNSDLPOAmod_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
@@ -429,13 +405,6 @@ Partial Public Class frmMenu
         frmDPRecovery.MdiParent = Me
         frmDPRecovery.Show()
         mnuDPRecoveryModule.Enabled = False
-    End Sub
-
-    Private Sub mnuSetDummyFields_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSetDummyFields.ItemClick
-        MainformDisplay()
-        frmSSLDummydisable.MdiParent = Me
-        frmSSLDummydisable.Show()
-        mnuSetDummyFields.Enabled = False
     End Sub
 
     Private Sub mnuSSLSMSFileExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSSLSMSFileExport.ItemClick

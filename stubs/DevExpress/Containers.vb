@@ -823,6 +823,9 @@ Namespace DevExpress.XtraTab
         Public Property TabMiddleClickFiringMode As TabMiddleClickFiringMode
         ''' <summary>Whether the tab headers stretch over the control's width; the stand-in's headers keep their size, so it is only held.</summary>
         Public Property HeaderAutoFill As DefaultBoolean
+        Public Property ShowHeaderFocus As DefaultBoolean
+        Public Property TabPageWidth As Integer
+        Public Property ToolTipController As ToolTipController
     End Class
 
     Public Enum TabMiddleClickFiringMode

@@ -69,6 +69,14 @@ Namespace DevExpress.XtraEditors
             MyBase.OnLoad(e)
             _loaded = True
         End Sub
+
+        ''' <summary>
+        ''' Mono's Form validates every child as it closes; WinForms validates the active control only, so a screen
+        ''' whose other editors hold a saved code or nothing still closes from its Exit.
+        ''' </summary>
+        Public Overrides Function ValidateChildren() As Boolean
+            Return Validate()
+        End Function
     End Class
 
     Public Class XtraUserControl
@@ -121,6 +129,8 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         Public Property LineStyle As Drawing2D.DashStyle
+        Public Property ToolTip As String
+        Public Property ToolTipTitle As String
     End Class
 
     ''' <summary>A panel; BorderStyle is the editors' border kind.</summary>
@@ -225,6 +235,7 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        Public Property ShowToolTips As Boolean = True
     End Class
 
     Public Class SimpleButtonImageOptions

@@ -505,6 +505,7 @@ Namespace DevExpress.XtraEditors
             MaskBox.WordWrap = Properties.WordWrap
             MaskBox.AcceptsTab = Properties.AcceptsTab
         End Sub
+        Public Property UseOptimizedRendering As Boolean
     End Class
 
     ''' <summary>A text editor with buttons beside it; a click raises ButtonClick.</summary>
@@ -591,7 +592,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnButtonClick(e As ButtonPressedEventArgs)
             Select Case e.Button.Kind
-                Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down
+                Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down, ButtonPredefines.[Default]
                     If IsPopupOpen Then ClosePopup() Else ShowPopup()
             End Select
         End Sub

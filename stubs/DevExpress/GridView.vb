@@ -389,7 +389,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         ''' <summary>The value of a cell; columns without a data field keep the values set on them.</summary>
-        Public Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
+        Private Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
             Dim r = GetRow(rowHandle)
             If r Is Nothing Then Return Nothing
             Dim field = FieldOf(column)
@@ -1173,7 +1173,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Public Property BestFitMaxRowCount As Integer = -1
+        Public Property ScrollStyle As ScrollStyleFlags
     End Class
+
+    ''' <summary>How a grid view scrolls while its scroll bar is dragged.</summary>
+    <Flags>
+    Public Enum ScrollStyleFlags
+        None = 0
+        LiveVertScroll = 1
+        LiveHorzScroll = 2
+    End Enum
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Base

@@ -146,6 +146,16 @@ Partial Public Class DataServiceTests
     End Sub
 
     <Fact>
+    Public Sub EkycMailPageMailsTheAcknowledgementOfTheUploadedRequests()
+        ' The file named by SUBSCRIBER_NO generated request SR0001 (db/114); the acknowledgement goes to the card's address.
+        Page("Ekycmail.aspx?SUBSCRIBER_NO=EKYC20261201.xml&EMAIL=customer@localhost")
+        Dim lcMail As String = Directory.GetFiles("/tmp/ccm/mail", "*.eml").Select(Function(f) File.ReadAllText(f)).Last(Function(m) m.Contains("EKYC20261201.xml"))
+        Assert.Contains("To: ekyc@localhost", lcMail)
+        Assert.Contains("Subject: Updated E-KYC Records", lcMail)
+        Assert.Contains("ACK_EKYC20261201.xml", lcMail)
+    End Sub
+
+    <Fact>
     Public Sub EmailUpdatePageTakesTheSubscribersNewAddress()
         Assert.Contains("Update Sucessfully", Page("EmailUpdate.aspx?SubscriberNo=1&Email=customer@localhost"))
         Assert.Equal("customer@localhost", FirstRow("SELECT free_text7 FROM subscribers WHERE subscriber_no = '1'")(0).ToString())
@@ -217,5 +227,24 @@ Partial Public Class DataServiceTests
                 Directory.Delete(lcCopy, True)
             End Try
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AutoCdslDisPinMarksTheAccountThatCdslAccepted()
+        ' It logs in with encryptUsername/encryptPassword; the CDSL DIS API of vw_autodpyn (127.0.0.1:8735) answers
+        ' status 000, encrypted with the view's key as the service decrypts it.
+        Dim laKey() As Byte = Encoding.UTF8.GetBytes("0123456789abcdef0123456789abcdef")
+        Dim laPlain() As Byte = Encoding.UTF8.GetBytes("{""Status"":""000""}")
+        Dim lcAnswer As String
+        Using loAes As New System.Security.Cryptography.RijndaelManaged With {.Key = laKey, .IV = New Byte(15) {}}
+            lcAnswer = Convert.ToBase64String(loAes.CreateEncryptor().TransformFinalBlock(laPlain, 0, laPlain.Length))
+        End Using
+        Using loCdsl As New OutsideHost("http://127.0.0.1:8735/", lcAnswer)
+            moHost.Channel("CCMADMIN", "Ccm12345").AutoCDSLdispin("1200000000000001")
+            Dim lcRequest As String = ""
+            Assert.True(loCdsl.Requests.TryDequeue(lcRequest))
+            Assert.StartsWith("POST /cdsl/dis multipart/form-data", lcRequest)
+        End Using
+        Assert.Equal("Y", FirstRow("SELECT dis_flag FROM cdslond.beneficiary_account WHERE dept_code = 101")(0).ToString())
     End Sub
 End Class

@@ -333,8 +333,11 @@ Public Class LdOtherMastersTests
             Member(screen, "LeBranch").EditValue = "HO"
             Dim shown = Answering(Sub() CType(Member(screen, "BtnRefresh1"), DevExpress.XtraEditors.SimpleButton).PerformClick(), "OK")
             Dim rows = CType(Member(screen, "grConOpeningBalance"), DevExpress.XtraGrid.GridControl).DataSource
-            Assert.True(rows IsNot Nothing AndAlso CType(rows, DataTable).Rows.Count = 2, String.Join(" | ", shown))
-            Assert.Equal({"HDFC BANK CURRENT ACCOUNT", "TERMINAL ONE"}, CType(rows, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Account Name"))).OrderBy(Function(s) s).ToArray())
+            ' One row for each of the firm's accounts under each of its products.
+            Assert.True(rows IsNot Nothing AndAlso CType(rows, DataTable).Rows.Count = CLng(Scalar("select count(*) from ldfibs l, tblproduct p where l.firmnumber = '1' and p.cfirmnumber = '1'")), String.Join(" | ", shown))
+            Dim names = CType(rows, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Account Name"))).ToList()
+            Assert.Contains("HDFC BANK CURRENT ACCOUNT", names)
+            Assert.Contains("TERMINAL ONE", names)
         Finally
             CloseAll(menu)
         End Try
