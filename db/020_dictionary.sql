@@ -39,3 +39,8 @@ GRANT SELECT ON public.user_users, public.dba_users, public.all_users, public.db
 -- Oracle's TO_DATE on a date value: the date written and read back in the given format.
 CREATE FUNCTION public.to_date(timestamp, text) RETURNS date LANGUAGE sql STABLE
 AS $$ SELECT oracle.to_date(pg_catalog.to_char($1, $2), $2) $$;
+
+-- The database links the code names (table@link) and the user each logs in as; every link points at this database.
+CREATE VIEW public.user_db_links AS
+SELECT db_link::varchar, username::varchar, '127.0.0.1'::varchar AS host, DATE '2020-04-01' AS created
+FROM (VALUES ('CMLDLINK', 'LDBO'), ('CMCDSLLINK', 'DPCDSL'), ('CMNSDLLINK', 'DPNSDL'), ('CMMDMLINK', 'LDMDM')) AS l (db_link, username);

@@ -1,11 +1,16 @@
 -- Tables that the screens of several groups read and write: one definition each, with the columns that every
 -- group's SQL names; each group's db file adds its own rows, naming its columns.
 
--- The back office's schema LDBO, which the L&D screens name (also over the link @CMLDLINK, which is this database).
+-- The schemas of the users the database links log in as (user_db_links): the L&D back office LDBO, the CDSL and NSDL
+-- depositories DPCDSL and DPNSDL, the master data LDMDM. A name over a link is in its user's schema; what a schema
+-- lacks is this database's own table of that name (db/990_link_schemas.sql).
 CREATE SCHEMA ldbo;
-GRANT USAGE ON SCHEMA ldbo TO dba;
-ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo GRANT ALL ON TABLES TO dba;
-ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo GRANT ALL ON SEQUENCES TO dba;
+CREATE SCHEMA dpcdsl;
+CREATE SCHEMA dpnsdl;
+CREATE SCHEMA ldmdm;
+GRANT USAGE ON SCHEMA ldbo, dpcdsl, dpnsdl, ldmdm TO dba;
+ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo, dpcdsl, dpnsdl, ldmdm GRANT ALL ON TABLES TO dba;
+ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo, dpcdsl, dpnsdl, ldmdm GRANT ALL ON SEQUENCES TO dba;
 
 -- State and city look-ups.
 CREATE TABLE zensatro.tblstatelookup (cstate varchar(50) PRIMARY KEY);

@@ -118,14 +118,16 @@ BEGIN
 END $$;
 
 -- Courier, introducer and analyst masters (one screen, FrmLDCourOrIntroOrAnalystMaster): a code per firm with its
--- name and address. The courier's table is db/120's tblcourier, made after this file runs: its courier-master
--- columns (cfirmnumber, ccourieraddress1-3, ccouriercity, ncourierpincode, ccourierstate, ccouriercountry) and a key of
--- firm and code are not there yet, so the courier variant's save stops on them (README).
-CREATE TABLE zensatro.tblintroducer (
+-- name and address, in the back office (the screen names them over the link @cmldlink, whose user is LDBO).
+CREATE TABLE ldbo.tblcourier (
+  cfirmnumber varchar(10), ccouriercode varchar(10), ccouriername varchar(30), ccourieraddress1 varchar(100),
+  ccourieraddress2 varchar(100), ccourieraddress3 varchar(100), ccouriercity varchar(15), ncourierpincode numeric(6),
+  ccourierstate varchar(20), ccouriercountry varchar(20));
+CREATE TABLE ldbo.tblintroducer (
   cfirmnumber varchar(10), cintroducercode varchar(10), cintroducername varchar(30), cintroduceraddress1 varchar(100),
   cintroduceraddress2 varchar(100), cintroduceraddress3 varchar(100), cintroducercity varchar(15), nintroducerpincode numeric(6),
   cintroducerstate varchar(20), cintroducercountry varchar(20));
-CREATE TABLE zensatro.tblanalyst (
+CREATE TABLE ldbo.tblanalyst (
   cfirmnumber varchar(10), canalystcode varchar(10), canalystname varchar(30), canalystaddress1 varchar(100),
   canalystaddress2 varchar(100), canalystaddress3 varchar(100), canalystcity varchar(15), nanalystpincode numeric(6),
   canalyststate varchar(20), canalystcountry varchar(20));
@@ -142,21 +144,21 @@ DECLARE
 BEGIN
   IF cardinality(firms) = 0 AND p_uact <> 'U' THEN RETURN 'ORA-20001: Select a firm.'; END IF;
   IF p_uact = 'I' THEN
-    EXECUTE format('SELECT count(*) FROM zensatro.%I WHERE c%scode = $1 AND cfirmnumber = ANY ($2)', t, p_kind) INTO n USING p_code, firms;
+    EXECUTE format('SELECT count(*) FROM ldbo.%I WHERE c%scode = $1 AND cfirmnumber = ANY ($2)', t, p_kind) INTO n USING p_code, firms;
     IF n > 0 THEN RETURN 'ORA-20001: ' || initcap(p_kind) || ' Code ' || p_code || ' already exists.'; END IF;
-    EXECUTE format('INSERT INTO zensatro.%1$I (cfirmnumber, c%2$scode, c%2$sname, c%2$saddress1, c%2$saddress2, c%2$saddress3, c%2$scity,
+    EXECUTE format('INSERT INTO ldbo.%1$I (cfirmnumber, c%2$scode, c%2$sname, c%2$saddress1, c%2$saddress2, c%2$saddress3, c%2$scity,
                     n%2$spincode, c%2$sstate, c%2$scountry) SELECT f, $1, $2, $3, $4, $5, $6, $7, $8, $9 FROM unnest($10) f', t, p_kind)
       USING p_code, p_name, p_add1, p_add2, p_add3, p_city, nullif(trim(p_pincode), '')::numeric, p_state, p_country, firms;
     RETURN '99~Saved Successfully.';
   ELSIF p_uact = 'U' THEN
-    EXECUTE format('UPDATE zensatro.%1$I SET c%2$sname = $2, c%2$saddress1 = $3, c%2$saddress2 = $4, c%2$saddress3 = $5, c%2$scity = $6,
+    EXECUTE format('UPDATE ldbo.%1$I SET c%2$sname = $2, c%2$saddress1 = $3, c%2$saddress2 = $4, c%2$saddress3 = $5, c%2$scity = $6,
                     n%2$spincode = $7, c%2$sstate = $8, c%2$scountry = $9 WHERE c%2$scode = $1', t, p_kind)
       USING p_code, p_name, p_add1, p_add2, p_add3, p_city, nullif(trim(p_pincode), '')::numeric, p_state, p_country;
     GET DIAGNOSTICS n = ROW_COUNT;
     IF n = 0 THEN RETURN 'ORA-20001: ' || initcap(p_kind) || ' Code ' || p_code || ' does not exist.'; END IF;
     RETURN '99~Updated Successfully.';
   ELSIF p_uact = 'D' THEN
-    EXECUTE format('DELETE FROM zensatro.%I WHERE c%scode = $1 AND cfirmnumber = ANY ($2)', t, p_kind) USING p_code, firms;
+    EXECUTE format('DELETE FROM ldbo.%I WHERE c%scode = $1 AND cfirmnumber = ANY ($2)', t, p_kind) USING p_code, firms;
     GET DIAGNOSTICS n = ROW_COUNT;
     IF n = 0 THEN RETURN 'ORA-20001: ' || initcap(p_kind) || ' Code ' || p_code || ' does not exist in the selected firms.'; END IF;
     RETURN '99~Deleted Successfully.';

@@ -67,6 +67,7 @@ Namespace Oracle.ManagedDataAccess.Client
             Try
                 Npg = New NpgsqlConnection(PgConnectionString())
                 Npg.Open()
+                If OracleSql.Links Is Nothing Then OracleSql.Links = ReadLinks(Npg)
             Catch ex As Exception
                 If Npg IsNot Nothing Then Npg.Dispose()
                 Npg = Nothing
@@ -74,11 +75,25 @@ Namespace Oracle.ManagedDataAccess.Client
             End Try
         End Sub
 
+        ''' <summary>The database's links and the user each logs in as (user_db_links), whose schema a name over the link is in.</summary>
+        Private Shared Function ReadLinks(connection As NpgsqlConnection) As Dictionary(Of String, String)
+            Dim links As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+            Try
+                Using cmd As New NpgsqlCommand("SELECT db_link, username FROM user_db_links", connection), r = cmd.ExecuteReader()
+                    While r.Read()
+                        links(r.GetString(0)) = r.GetString(1)
+                    End While
+                End Using
+            Catch ex As PostgresException
+            End Try
+            Return links
+        End Function
+
         ''' <summary>Opens with the current credentials and changes the user's password to newPassword.</summary>
         Public Sub OpenWithNewPassword(newPassword As String)
             Open()
             Try
-                Using cmd As New NpgsqlCommand("ALTER USER CURRENT_USER PASSWORD '" & newPassword.Replace("'", "''") & "'", Npg)
+                Using cmd As New NpgsqlCommand("ALTER USER CURRENT_USER PASSWORD '" & newPassword.ToLowerInvariant().Replace("'", "''") & "'", Npg)
                     cmd.ExecuteNonQuery()
                 End Using
             Catch ex As Exception

@@ -1,7 +1,7 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
 ' project's SQL needs: ":name" binds, "(+)" outer joins, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
-' (table@link names a table of this database) and the names of packaged procedures. String
+' (every link points at this database: table@link names the table in the schema of the link's user, user_db_links) and the names of packaged procedures. String
 ' literals, quoted names and comments are left as they are.
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -20,6 +20,10 @@ Namespace Oracle.ManagedDataAccess.Client
             (New Regex("(?<=[\w$#""])@[A-Za-z_][\w$#]*"), "")}
         Private ReadOnly RownumLimit As New Regex("(?<![\w.])ROWNUM\s*(<=|<|=)\s*(\d+)", RegexOptions.IgnoreCase)
         Private ReadOnly Rownum As New Regex("(?<![\w.])ROWNUM\b", RegexOptions.IgnoreCase)
+        ''' <summary>The database's links and the user (schema) each logs in as; OracleConnection reads them once.</summary>
+        Friend Links As Dictionary(Of String, String)
+        ''' <summary>A name without its owner over a link: it is in the schema of the link's user.</summary>
+        Private ReadOnly LinkedName As New Regex("(?<![\w$#.""])([A-Za-z_][\w$#]*)@([A-Za-z_][\w$#]*)")
         Private ReadOnly OuterJoinMark As String = ChrW(3)
         Private ReadOnly OuterMark As New Regex("\(\s*\+\s*\)")
         Private ReadOnly MarkedColumn As New Regex("([A-Za-z_][\w$#]*)\s*\.\s*[A-Za-z_][\w$#]*\s*" & ChrW(3))
@@ -75,6 +79,7 @@ Namespace Oracle.ManagedDataAccess.Client
         Function Translate(sql As String, bindTo As Func(Of String, Integer, String)) As String
             Dim literals As New List(Of String)
             Dim code = Mask(If(sql, ""), literals)
+            code = LinkedName.Replace(code, Function(m) If(Links IsNot Nothing AndAlso Links.ContainsKey(m.Groups(2).Value), Links(m.Groups(2).Value) & "." & m.Groups(1).Value, m.Value))
             code = OuterJoins(code)
             For Each rw In Rewrites
                 code = rw.Pattern.Replace(code, rw.Replacement)
