@@ -247,3 +247,15 @@ BEGIN
 END $$;
 -- The product the opening balance lists each account under.
 INSERT INTO zensatro.tblproduct (cfirmnumber, nproductcode, cproductdescription) SELECT '1', 1, 'EQUITY' WHERE NOT EXISTS (SELECT 1 FROM zensatro.tblproduct WHERE cfirmnumber = '1' AND nproductcode = 1);
+
+-- FII/IC XLS Field Master: each client's export layout (tblfiixlshead), its fields (tblfiixls) and the selections
+-- the fields are picked from (tblfiilookup); the screen reads them over the L&D link.
+CREATE TABLE IF NOT EXISTS zensatro.tblfiixlshead (cfirmnumber varchar(200), cclientcode varchar(200), csegment varchar(200), cbuydefault varchar(200), cselldefault varchar(200), csquareoffbuydefault varchar(200), csquareoffselldefault varchar(200), cheader1 varchar(200), cheader2 varchar(200), cheader3 varchar(200), cheader4 varchar(200), cheader5 varchar(200), cheader6 varchar(200), cheader7 varchar(200), cheader8 varchar(200), cheader9 varchar(200), cheader10 varchar(200), cheader11 varchar(200), cheader12 varchar(200), cheader13 varchar(200), cfooter1 varchar(200), cfooter2 varchar(200), cfooter3 varchar(200), cfooter4 varchar(200), cfooter5 varchar(200), cfooter6 varchar(200), cfooter7 varchar(200), cfooter8 varchar(200), cfooter9 varchar(200), cfooter10 varchar(200), cfooter11 varchar(200), cfooter12 varchar(200), cfooter13 varchar(200), cexchprefixvalue varchar(200), cexchsufixvalue varchar(200), cquerystring varchar(4000), cheaderrecord varchar(200), cgroupcondition varchar(4000), ctablecondition varchar(4000), nformatnumber numeric, cfiletype varchar(200), ctradewisedetails varchar(200), cgroupbytotal varchar(200), cverticalcontract varchar(200), cfileseprator varchar(200), cfilenameing varchar(200), cemailid varchar(200), csubject varchar(200), cemailbody varchar(4000), nexchangecase numeric, nbuysellseperate numeric, nshowheader numeric);
+CREATE TABLE IF NOT EXISTS zensatro.tblfiixls (
+    cfirmnumber varchar(10), cclientcode varchar(20), csegment varchar(50), cfieldname varchar(100), nordernumber numeric,
+    cheadervalue varchar(200), cprefixvalue varchar(50), csuffixvalue varchar(50), cformatvalue varchar(50),
+    cretrivefield varchar(200), cgroupfieldname varchar(200), nformatnumber numeric, nexcelcolumn numeric
+);
+CREATE TABLE IF NOT EXISTS zensatro.tblfiilookup (
+    cselection varchar(100), ccashfieldvalue varchar(200), ccashgroup varchar(200), cfofieldvalue varchar(200), cfogroup varchar(200)
+);

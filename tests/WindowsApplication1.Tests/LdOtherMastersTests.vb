@@ -111,6 +111,7 @@ Public Class LdOtherMastersTests
     <InlineData("mnuLDRiskProfileMaster", "frmLDRiskProfileMast")>
     <InlineData("mnuAMLMasterProfile", "FrmLDAMLMasterProfile")>
     <InlineData("mnuOpeningBalance", "FrmLDOpeningBalance")>
+    <InlineData("mnuLdFiiIcXlsFieldMaster", "FrmLdFiiIcXlsFieldMaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Try
