@@ -375,6 +375,41 @@ Public Class BranchTerminalTests
         Assert.Contains("NEATPC01", machines)
     End Sub
 
+    ''' <summary>The IP master's Browse lists the addresses; the one picked is shown on the screen.</summary>
+    <Fact>
+    Public Sub BrowsedAddressIsShown()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shownAddress As String = Nothing
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               ' The messages the screen shows on opening are closed as the user does.
+                               For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso TypeOf f IsNot WindowsApplication1.FrmCommonBrowse).ToList()
+                                   box.Close()
+                               Next
+                               Dim browse = Application.OpenForms.OfType(Of WindowsApplication1.FrmCommonBrowse)().FirstOrDefault()
+                               If browse Is Nothing OrElse Not browse.Visible Then Return
+                               ' The user presses Enter on the first address listed.
+                               Dim grid = CType(browse.Controls.Find("grconBrowse", True).Single(), DevExpress.XtraGrid.GridControl)
+                               CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+                               Dim rows = grid.Controls.OfType(Of DataGridView)().Single()
+                               GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(rows, {New KeyEventArgs(Keys.Enter)})
+                           End Sub
+        t.Start()
+        Try
+            menu.Show()
+            Dim screen = OpenFromMenu(menu, "mnuIpMaster")
+            Field(Of Control)(screen, "ctxtIpAddress").Text = ""
+            Toolbar(screen, "Browse")
+            shownAddress = Field(Of Control)(screen, "ctxtIpAddress").Text
+            screen.Dispose()
+            menu.Hide()
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal("10.0.0.1", shownAddress)
+    End Sub
+
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
     Private Shared Function Texts(c As Control) As String
         Dim fi = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
