@@ -698,3 +698,864 @@ Partial Public Class frmDisplayTurnover
         Return grVwTurnbrokslab.RowCount > 0
     End Function
 End Class
+
+Partial Public Class frmDisplayTerminalBrok
+    Private objLdAppHelper As LdApplicationHelpers
+    Private ReadOnly Property m_LBServers As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property Cm_Co As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property customer As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property Cm_User As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property MasterResType As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property CurrentUIMode As String
+        Get
+            Return mCucat
+        End Get
+    End Property
+    Private ReadOnly Property FlashInsertHelper As String
+        Get
+            Return mCucat
+        End Get
+    End Property
+    Private ReadOnly Property PickFromCcmFacade As TORVEDOR.clsLdmasterdetails
+        Get
+            Return LoadDBDetails
+        End Get
+    End Property
+    Private ReadOnly Property mnuMenu As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
+    Private Property m_CllhFormEvent As LanbeDexTeminalBrok_Helper
+        Get
+            Return obj
+        End Get
+        Set(value As LanbeDexTeminalBrok_Helper)
+            obj = value
+        End Set
+    End Property
+    Private ReadOnly Property LBServers As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ResDBType As String = "0"
+    Private Cm_conStr As String = "0"
+    Private ResType As String = "0"
+    Private ResDBName As String = String.Empty
+    Private m_DBServers As String = String.Empty
+    Private gesFileName As String = "LD"
+    Private IsViewOnlyForm As Boolean = False
+    ''' <summary>Set when another screen opens this one on a brokerage code (pcTermBrok).</summary>
+    Private IsAutoSearchTransNo As Boolean = True
+    Private UcNonEditColumns As Object = Nothing
+    Private Const UIModeInsertText As String = "I"
+    Private Const UIModeEditText As String = "U"
+    Private Const ViewState As String = "I"
+    Private Const NewState As String = "U"
+    Private Const gcCharPipe As String = "|"
+    Private Const gcCharTilde As String = "~"
+    Private Const DataOkStringValue As String = "99"
+    Private Const DisplayDesktopTerminalBrok As String = "DisplayDesktopTerminalBrok"
+    Private Const DBTBNAME_HELP As String = "\LDCCM.chm"
+    ' The columns of the terminal brokerage record and its slab grid.
+    Private Const DBTBFLD_BROK As String = "BrokCode"
+    Private Const DBTBFLD_TERMINAL As String = "Terminal"
+    Private Const DBTBFLD_MINBROK As String = "MinBrok"
+    Private Const DBTBFLD_MAKER As String = "Maker"
+    Private Const DBTBFLD_CHECK As String = "Checker"
+    Private Const DBTBFLD_STATUS As String = "Status"
+    Private Const DBTBFLD_ISDEFAULT As String = "IsDefault"
+    Private Const DBTBFLD_FARBROK As String = "FarBrok"
+    Private Const DBTBFLD_MINBROKFARCONTRCT As String = "MinBrokFarContract"
+    Private Const DBTBFLD_TERMMINBROK As String = "TermMinBrok"
+    Private Const DBTBFLD_FIRM As String = "FirmNumber"
+    Private Const DBTBFLD_GROUPS As String = "ID"
+    Private Const DBTBFLD_rATE As String = "BrokRise"
+    Private Const DBTBFLD_AMTFROM As String = "TermCode"
+    Private Const DISPFLD_SMGROUP_TRADE As String = "0"
+    Private ReadOnly moTerminalService As New TerminalBrokerageService
+
+    Private NotInheritable Class BarItemConstants
+        Public Const ExitMenu As String = UCMenuBar.MenuCaption.Exit
+        Public Const HelpMenu As String = UCMenuBar.MenuCaption.Refresh
+    End Class
+
+    ''' <summary>Builds the screen after its designer: the query builders, the slab checks, the firm list and the first record.</summary>
+    Private Sub SetFormDefaults()
+        moLdMasterDetail = LoadDBDetails
+        LDOBJECT = LoadDBDetails
+        ValidateInstance = New Validator(Me, grVwTerminalbrok)
+        InitializeForm()
+        ModifyFormForSecurities()
+    End Sub
+
+    Private Sub IntializeDisplayResource()
+        FillDNFillGrid()
+    End Sub
+
+    Private Sub SetCurrentLanbeDexConScripHelper(Of TInfo)(poForm As FrmCore)
+        SetDefaultValueAtLoad(Of TInfo)(poForm)
+    End Sub
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Overloads Function GetDataTable(pcSql As String, pcConnection As String) As DataTable
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection)
+    End Function
+
+    Private Function GetDisplayGridDT(pcSql As String, pcConnection As String) As DataView
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection).DefaultView
+    End Function
+
+    Private Sub ShowErrMsgBox(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Sub ExceptionMgr(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Function CustomMesgBox(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+        Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+
+    Private Function LdError(pcCommand As String, parInputs As ArrayList, pcDatabase As String, pcServers As String, pcServer As String, pnMode As Integer) As Object
+        Return moTerminalService.Send(pcCommand, parInputs, pcDatabase, pcServers, pcServer, pnMode)
+    End Function
+
+    Private Sub CmbFirmNoBindScrips(pcBrokCode As String, pcFirms As Object)
+        FillDNFillGrid()
+    End Sub
+
+    Private Sub CheckEditable(e As KeyEventArgs)
+        grVwTerminalbrok_PreviewKeyDown(e)
+    End Sub
+
+    Private Sub CellDisplayTextChanged(e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs)
+        grVwFirmDetails_FocusedColumnChanged(e)
+    End Sub
+
+    ''' <summary>Add (True) or modify: the code is editable only on add.</summary>
+    Private Sub EnableDisplayAfterNewSave(pbAdd As Boolean, pbEnable As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean)
+        mCucat = If(pbAdd, UIModeInsertText, UIModeEditText)
+        ctxtBrokCode.Enabled = pbAdd
+        If pbAdd Then ctxtBrokCode.Text = String.Empty
+    End Sub
+
+    Private Function CommonAfterEditMsg(ByRef pcResult As String) As Boolean
+        Return IsBrokDeclarationOk(pcResult)
+    End Function
+
+    Private Sub xfrmaddDisplayTerminalBrokitem()
+        SetDefaultValues()
+    End Sub
+
+    Private Sub xfrmEditdsipTeminalbrokItem()
+        EditDefaultValues()
+    End Sub
+
+    Private Sub xfrmSaveDisplayTerminalBrok()
+        DBOperationAfterSave()
+    End Sub
+
+    Private Sub xfrmDeletedisplayTerminalBrok()
+        CommonAfterOperation()
+    End Sub
+End Class
+
+Partial Public Class frmDisplayOptionBrok
+    Private moGdRowUpDownHelper As LdGridRowUpDownHelper
+    Private mIsDefault As Object
+    Private ReadOnly Property CurrentDpCode As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property mcSearchStr As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property msFormCaption As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property CallMode As String
+        Get
+            Return mCucat
+        End Get
+    End Property
+    Private ReadOnly Property defHostLoginID As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Private ReadOnly Property TransServerList As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private Property clsDataLayer As LanbeDexOptionBrok_Helper
+        Get
+            Return pcLanbeDexOptionBrok
+        End Get
+        Set(value As LanbeDexOptionBrok_Helper)
+            pcLanbeDexOptionBrok = value
+            mObjDisplayOptionBrok_Helper = value
+        End Set
+    End Property
+    Private MainConnection As String = "0"
+    Private cCnStr As String = "0"
+    Private iniConvID As String = String.Empty
+    Private SessionID As String = String.Empty
+    Private TransConnection As String = String.Empty
+    Private IsWriterBrokerRole As Boolean = False
+    ''' <summary>Set when another screen opens this one on a brokerage code (pcOptionBrok).</summary>
+    Private ConfigSdat As Boolean = True
+    Private Const valSepOne As String = "|"
+    Private Const valsepfour As String = "="
+    Private Const valSepRecord As String = "~"
+    Private Const TransSessionKey As String = "Session_Id="
+    Private Const TransSuccessCode As String = "99"
+    Private Const ErrMsgMarker As String = "Error"
+    Private Const ErrMsgSeparator As Char = "~"c
+    Private Const ErrMsgPrefix As String = "Error:"
+    Private Const C_GRANT_DISP As String = "I"
+    Private Const C_GRANT_DEL_DISP As String = "U"
+    Private Const C_CHM_FILE_NAME As String = "\LDCCM.chm"
+    Private Const C_FN_DISPLAYOPTBROK As String = "120501"
+    Private Const C_ID_OPTIONGEN_BR As String = "120502"
+    Private Const C_ID_OPTIONGEN_BR_DES As String = "120503"
+    Private Const C_FN_OPTIONGEN_FIRMS As String = "120504"
+    Private Const C_BROK_MINBROK As String = "120505"
+    Private Const C_FN_OPTBROK_DFLT As String = "120506"
+    Private Const FM_FN As String = "OPTBROKADD"
+    Private Const MN_FN As String = "OPTBROKEDIT"
+    Private Const SM_MF_FN_DISPLAYOPTIONBRKS As String = "OPTBROKDEL"
+    Private Const colBrokCode As String = "OPTBROK_ID"
+    Private Const colBrokCodeAlias As String = "OPTBROK_ID"
+    Private ReadOnly moOptionService As New OptionBrokerageService
+
+    ''' <summary>The option brokerage record's columns and captions, and its query builder.</summary>
+    Private NotInheritable Class clsDisplayOptionBroker
+        Public Const colSLABFROM_AMOUNT As String = "SLABFROM_AMOUNT"
+        Public Const colSLABTO_AMOUNT As String = "SLABTO_AMOUNT"
+        Public Const colBroker As String = "BROKERAGE"
+        Public Const colFirmNo As String = "FIRMNO"
+        Public Const colCucat As String = "CUCAT"
+        Public Const ColCucat2 As String = "CUCAT"
+        Public Const CodeMaker As String = "MAKER"
+        Public Const CodeChecker As String = "CHECKER"
+        Public Const CodeRecDate As String = "RECDATE"
+        Public Const ColOptionbrok As String = "Option brokerage"
+        Public Const COLBrok As String = "Brokerage Code cannot be empty"
+        Public Const COLBrokDesc As String = "Brokerage Description cannot be empty"
+        Public Const DispFirmNo As String = "Firm No cannot be empty"
+        Public Const DispBroker As String = "Brokerage"
+        Public Const DispSlabFrom As String = "the start amount"
+        Public Const DispSlabTo As String = "The end amount"
+        Public Const DefaultNullText As String = ""
+        Public Shared Function getDisplayOptionBrok(poSession As TORVEDOR.clsconnection, pnMode As Integer, pcCode As String, pcFirm As String, pcFlag As String, pcConnection As String) As String
+            Return New TORVEDOR.clsLdmasterdetails().getDisplayOptionBrok(poSession, pnMode, pcCode, pcFirm, pcFlag, pcConnection)
+        End Function
+    End Class
+    Private NotInheritable Class CallType
+        Public Const ConCallAdd As String = "I"
+    End Class
+    Private NotInheritable Class MasterTables
+        Public Const OptionBrok As String = "TBLOPTIONBROKMASTER"
+        Public Const OptionBrokAlias As String = "TBLCCMOPTIONBROKMAST"
+    End Class
+    Private NotInheritable Class OptionBrok
+        Public Const BrokDesc As String = "Brokerage Code"
+    End Class
+    Private NotInheritable Class ConScripBrok
+        Public Const mnuExit As String = UCMenuBar.MenuCaption.Exit
+        Public Const mnuColumnFilter As String = UCMenuBar.MenuCaption.Refresh
+    End Class
+    Private NotInheritable Class MenuDefinitions
+        Public NotInheritable Class RoleMenus
+            Public Shared ReadOnly Property RootMenuItemsForRole As frmMenu
+                Get
+                    Return My.Forms.frmMenu
+                End Get
+            End Property
+        End Class
+    End Class
+
+    ''' <summary>Builds the screen after its designer: the query builders, the slab checks, the firm list and the first record.</summary>
+    Private Sub InitializeForm()
+        mObjMasDet = pcldmasterdetails
+        mObjSearchAssignHelper = New SearchAssignHelper(Me, grVwOptionbrok)
+        Initialization()
+    End Sub
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Function ReadonlyRecords(pcSql As String, pcConnection As String) As DataView
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection).DefaultView
+    End Function
+
+    Private Function PopRecordset(pcSql As String, pcConnection As String) As DataTable
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection)
+    End Function
+
+    Private Sub HandleException(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Sub ErrorExceptionHandling(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Sub ShowCustomerDetailPanel(poGridView As GridView)
+        SetGridFeatures_Base(poGridView)
+    End Sub
+
+    Private Sub ProcessPreviousData(Of TInfo)(poForm As FrmCore)
+        SetDefaultValueAtLoad(Of TInfo)(poForm)
+    End Sub
+
+    Private Function ExecTransaction(pcCommand As String, parParams As ArrayList, pcSession As String, pcConnection As String, pcServer As String, pnMode As Integer) As String
+        Return moOptionService.ExecTransaction(pcCommand, parParams, pcSession, pcConnection, pcServer, pnMode)
+    End Function
+
+    Private Sub FillProductDetails(pcBrokCode As String, pcFirms As String)
+        SetFillMstDetails(pcBrokCode, pcFirms)
+    End Sub
+
+    ''' <summary>Add (True) or modify: the code is editable only on add.</summary>
+    Private Sub SetControlState(pbAdd As Boolean, pbEnable As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean)
+        mCucat = If(pbAdd, C_GRANT_DISP, C_GRANT_DEL_DISP)
+        SetControlEnableDisable(pbAdd)
+        If pbAdd Then ctxtBrokCode.Text = String.Empty
+    End Sub
+
+    Private Function ValidateRecord() As Boolean
+        Return CheckMandatoryMstFields()
+    End Function
+
+    Private Function ProcessRecord(ByRef pcResult As String) As Boolean
+        Return ConstructTransactionXml(pcResult)
+    End Function
+
+    Private Sub KeyHandler(e As KeyEventArgs)
+        grVwOptionbrok_PreviewKeyDown(e)
+    End Sub
+
+    Private Sub FillFirmleveGridDetails(e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs)
+        grVwOptionbrok_FocusedColumnChanged(e)
+    End Sub
+
+    Private Sub display_add_form_header()
+        AdjustButtons()
+    End Sub
+End Class
+
+Partial Public Class frmNormalDeviceBrok
+    Private myObjCommon As LDCommon
+    Private myObjPeriodMapping As LdPeriodMapping
+    Private _IsDefault As Object
+    Private ReadOnly Property gcCompanyCode As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property gcFinancialYear As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property PADQ As TORVEDOR.clsLdmasterdetails
+        Get
+            Return Ldmasterdetails
+        End Get
+    End Property
+    Private ReadOnly Property psCommonMaster As TORVEDOR.clsLdmasterdetails
+        Get
+            Return Ldmasterdetails
+        End Get
+    End Property
+    Private gcConnectionName As String = "0"
+    Private gbLimitMenuItems As Boolean = False
+    Private Const xcIncludeSpclChars As String = "'"
+    Private Const TIME_EMPTY_RULE As String = "N"
+    Private Const TIME_LABEL_NAME As String = "End amount"
+    Private Const LBLINCLUSIVEBROK As String = "Brokerage"
+    Private Const CONSTANTSTATUSLABELNAME As String = "Slab: Press Enter on the last row to add a row."
+    Private Const pscUniqueStringSaperator As String = ","
+    Private Const pcUniqueStringSaperator As String = ","
+    ' The field names of the brokerage record the save sends, each followed by its value.
+    Private Const LBLTOTALBROKLABEL As String = "MinTotalBrok="
+    Private Const LBLMINBROKLABEL As String = "MinBrok="
+    Private Const LBLMINBROKAPPLICABILITY As String = "MinApplicability="
+    Private Const TxtMaxOrderBrokScripWise As String = "MaxOrderBrok="
+    Private Const TxtFarContracts As String = "FarContractBrok="
+    Private Const TxtMinBrokpaisa As String = "MinOrderPer="
+    Private Const TxtFoMaxBrok As String = "FOMaxBrok="
+    Private Const TxtMinBrokCash As String = "MinTotalCashBrok="
+    Private Const TxtMaxOrderBrokLeg2ScripWise As String = "MaxOrderBrokLeg2="
+    Private Const TxtMinTotBrokLeg2 As String = "MinTotalBrokLeg2="
+    Private ReadOnly SessionClientTcpMaster As New DeviceGatewayClient
+    ' The slab grid's columns under the names the save and checks use.
+    Private ReadOnly Property colBegin As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return ColStart
+        End Get
+    End Property
+    Private ReadOnly Property colEndTime As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return colEnd
+        End Get
+    End Property
+    Private ReadOnly Property colTs As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return colBrokRs
+        End Get
+    End Property
+    Private ReadOnly Property colBeginDate As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return ColDSquareRs
+        End Get
+    End Property
+    Private ReadOnly Property colEndDate As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return ColVSquareRs
+        End Get
+    End Property
+    Private ReadOnly Property colBeginTime As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return colOpenPosRs
+        End Get
+    End Property
+    Private ReadOnly Property colFutBrokerage As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return ColBrokerage
+        End Get
+    End Property
+
+    ''' <summary>The report kinds the query builder takes: the navigator's list, the display and the slab grid.</summary>
+    Private NotInheritable Class enumReportType
+        Public Const DISPLAY_DATA As Integer = 3
+        Public Const CSV As Integer = 1
+        Public Const DATATABLE As Integer = 2
+    End Class
+    Private NotInheritable Class enumParentMenues
+        Public Shared ReadOnly Property mnuDeliveryDeviceBrok As DevExpress.XtraBars.BarButtonItem
+            Get
+                Return My.Forms.frmMenu.mnuNormalDeviceBrok
+            End Get
+        End Property
+    End Class
+    Private NotInheritable Class MenuID
+        Public Const RefreshDN As String = UCMenuBar.MenuCaption.Refresh
+        Public Const BackAdd As String = UCMenuBar.MenuCaption.Browse
+    End Class
+    Private NotInheritable Class Message
+        Public Const BROKERAGE_MESSAGE_TEXT As String = "Brokerage must be a number from 0 to 100."
+    End Class
+    ''' <summary>The names of the record's fields in the list its save sends, and the reply's success prefix.</summary>
+    Private NotInheritable Class MessageCaption
+        Public Const VSQUARENUM As String = "Square-up brokerage"
+        Public Const COMPACCOUNTNAME As String = "WB"
+        Public Const STREAMTYPE As String = "Firms="
+        Public Const PROVIDER As String = "Provider="
+        Public Const LOCATION As String = "Mode="
+        Public Const BROKCODE As String = "BrokCode="
+        Public Const DEVICE_NAME As String = "Device="
+        Public Const BROKNAME As String = "BrokName="
+        Public Const ISDEFAULT As String = "IsDefault="
+        Public Const BROKSLAB As String = "Slabs="
+        Public Const BUSINESSPROFILETYPE As String = "Profile="
+        Public Const ACTION As String = "Address="
+        Public Const MAXOPENPOSITIONBROK As String = "MaxOpenPosBrok="
+        Public Const OPENPOSITIONLOTWISEBROK As String = "OpenPosLotwiseBrok="
+        Public Const DefineBroker As String = "DefineBroker"
+        Public Const [True] As String = "99"
+    End Class
+    Private NotInheritable Class Enumerations
+        Public Enum Security
+            BROKER
+        End Enum
+        Public Enum ProcessingFlag
+            L
+        End Enum
+    End Class
+    ''' <summary>The client's address, role and version the gateway request carries.</summary>
+    Private NotInheritable Class Globals
+        Public Const Role As Integer = 0
+        Public Const Async As Boolean = False
+        Public Const SenderPortNumber As Integer = 0
+        Public Const VersionWB As String = "CCM"
+        Public Const Provider As String = "ORACLE"
+        Public Shared ReadOnly Property SenderIpAddress As String
+            Get
+                Return "127.0.0.1"
+            End Get
+        End Property
+        Public Shared ReadOnly Property CommonOverWeb As String()
+            Get
+                Return gcDataString
+            End Get
+        End Property
+        Public Shared Sub LogException(ex As Exception, frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+        Public Shared Function ShowMessageBox(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+            Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+        End Function
+    End Class
+    ''' <summary>The user, database and messages the screen's queries and saves use.</summary>
+    Private NotInheritable Class psCCMSystemInfo
+        Public Const mcCreateRowtoCustomer As Boolean = True
+        Public Const csSQLWithORAAP As String = "0"
+        Public Shared ReadOnly Property UserNameCommon As TORVEDOR.clsconnection
+            Get
+                Return LdSession
+            End Get
+        End Property
+        Public Shared ReadOnly Property CoBrCode As String
+            Get
+                Return gcBrokslabcheckermaker
+            End Get
+        End Property
+        Public Shared Function CheckNull(Of T)(value As Object) As T
+            Return LdBrokerageMembers.CheckNull(Of T)(value)
+        End Function
+        Public Shared Function ReturnDataTable(pcSql As String, pcConnection As String) As DataTable
+            Return LdBrokerageMembers.GetData(pcSql, pcConnection)
+        End Function
+        Public Shared Sub DisplayError(ex As Exception, frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+        Public Shared Function DisplayMessageWithOkCancel(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+            Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+        End Function
+    End Class
+
+    ''' <summary>Builds the screen after its designer: the query builders, the slab checks, the firm list and the first record.</summary>
+    Private Sub InitForm()
+        objclsLdmasterdetails = Ldmasterdetails
+        prInitializeMe()
+    End Sub
+
+    Private Sub InitializeControls()
+        prFillJobbbrokslab()
+    End Sub
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Sub prCatchHandler(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Sub prMakeItemReadyOnly(poGridView As GridView)
+        poGridView.OptionsBehavior.Editable = False
+    End Sub
+
+    Private Sub RptDesignsB4Print(Of TInfo)(poForm As FrmCore)
+        SetDefaultValueAtLoad(Of TInfo)(poForm)
+    End Sub
+
+    Private Function GetDeliveryDeviceBrok(pnRole As Integer, pnMode As Integer, pcCode As String, pcFirm As String, pcFlag As String, pbAsync As Boolean) As String
+        Return objclsLdmasterdetails.getDeliveryDeviceBrok(LdSession, pnMode, pcCode, pcFirm, pcFlag)
+    End Function
+
+    Private Function ValidateGridBeforeSave(pbAllRows As Boolean, pcColRate As String, pcCaption As String, pcColStart As String, pcColEnd As String, pnMax As Double) As Boolean
+        Return myObjCommon.ValidateEndRs(pbAllRows, pcColEnd, pnMax) AndAlso myObjCommon.ValidateStartAndEnd(TIME_LABEL_NAME & " must be more than the start amount.", pcColStart, pcColEnd, pbAllRows)
+    End Function
+
+    Private Function ValidateGridBeforeAdd(poGridView As GridView, pcColEnd As String) As ValidateParameters
+        Return myObjCommon.FindMaxValueRow(poGridView, pcColEnd)
+    End Function
+
+    Private Function ValidateCells(pbAllRows As Boolean, pcColEnd As String, pbFocusCol As Boolean) As Boolean
+        Return myObjCommon.ValidateEndRs_Min(pbAllRows, pcColEnd, pbFocusCol)
+    End Function
+
+    Private Function ValidateGridColumnOnMaxCount(pcCaption As String, pcColStart As String, pcColEnd As String, pbAllRows As Boolean) As Boolean
+        Return myObjCommon.ValidateStartAndEnd(pcCaption & " must be more than the start amount.", pcColStart, pcColEnd, pbAllRows)
+    End Function
+
+    Private Function ValidateGridEmptyCell(pbAllRows As Boolean, pbFocusCol As Boolean, pcCaption As String, pcMessage As String) As Boolean
+        Return myObjCommon.ValidateOtherCols_Brokerage(pbAllRows, pbFocusCol, ColBrokerage.FieldName, pcCaption)
+    End Function
+
+    Private Function ValidateAndDisplayMessageforDSquarecell(pbAllRows As Boolean, pbFocusCol As Boolean) As Boolean
+        Return myObjCommon.ValidateOtherCols_VSquare(pbAllRows, ColDsquare.FieldName, "Delivery square-up brokerage", pbFocusCol)
+    End Function
+
+    Private Function ValidateGridColumnRange(pbAllRows As Boolean, pcColName As String, pcCaption As String, pbFocusCol As Boolean) As Boolean
+        Return myObjCommon.ValidateOtherCols_VSquare(pbAllRows, ColVSquare.FieldName, pcCaption, pbFocusCol)
+    End Function
+
+    Private Function ValidateAndDisplayMessageofOpenPositioncell(pbAllRows As Boolean, pbFocusCol As Boolean) As Boolean
+        Return myObjCommon.ValidateOtherCols_VSquare(pbAllRows, ColOpenPosition.FieldName, "Open position brokerage", pbFocusCol)
+    End Function
+
+    Private Function CheckControlValidation(poControl As Control, pcMessage As String) As Boolean
+        Return ValidateSearchControl(poControl, pcMessage)
+    End Function
+
+    Private Function CheckNumericEditValidationCheckyValue(pbAllRows As Boolean, pcColName As String, pbFocusCol As Boolean) As Boolean
+        Return Val(dtxtminbrok.Text) >= 0
+    End Function
+
+    Private Function CheckCalcEditMaxValidation(pbAllRows As Boolean, pnMax As Double, pcColName As String) As Boolean
+        Return Val(dtxtminbrok.Text) <= pnMax
+    End Function
+
+    Private Function CheckCalcEditValueRange(pbAllRows As Boolean, pcMin As String, pcMax As String) As Boolean
+        Return Val(dtxtMaxOrderBrok.Text) = 0 OrElse Val(dtxtMaxOrderBrok.Text) >= Val(dtxtminbrok.Text)
+    End Function
+
+    Private Sub FillDetailsGrid(pcBrokCode As String, pcFirms As String)
+        prFillJobbbrokslab(pcFirms, pcBrokCode)
+    End Sub
+
+    Private Sub DuplicateRowInGrid(e As KeyEventArgs)
+        grVwJobbbrokslab_PreviewKeyDown(e)
+    End Sub
+
+    Private Sub ValidateGridCell(e As KeyEventArgs)
+        If e.KeyCode = Keys.Delete Then myObjCommon.RemoveRowFromGrid(e)
+    End Sub
+
+    Private Sub CheckIfBeingCopied(e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs)
+        grVwJobbbrokslab_FocusedColumnChanged(e)
+    End Sub
+
+    ''' <summary>Add (True) or modify: the code is editable only on add.</summary>
+    Private Sub SetControlsState(pbAdd As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean)
+        mCucat = If(pbAdd, "I", "U")
+        SetControlStatus(pbAdd)
+        If pbAdd Then ctxtBrokCode.Text = String.Empty
+    End Sub
+
+    Private Function SaveDfValue(ByRef pcResult As String) As Boolean
+        Return PrepareDefineData(pcResult)
+    End Function
+End Class
+
+Partial Public Class frmDisplayClScripBrok
+    Private objCommonFunctions As CommonFunctions
+    Private objBaseValidateOperations As frmDisplayClScripBrok_BaseUserOperations
+    Private ReadOnly Property GET_ClscripBrokDetails As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property LD_Company As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property HdnCucatSelected As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property CONS_APP_CHARGESLAB As String
+        Get
+            Return gcBrokslabcheckermaker
+        End Get
+    End Property
+    Private ReadOnly Property LanbeDexClientScrip As TORVEDOR.clsLdmasterdetails
+        Get
+            Return broksDetails
+        End Get
+    End Property
+    Private ReadOnly Property msgBoxResult As DialogResult
+        Get
+            Return mnuBarAutomate.msgBoxResult
+        End Get
+    End Property
+    Private ReadOnly Property moLdcommFunc As LDcommonFunctions
+        Get
+            Return mnuBarAutomate.moLdcommFunc
+        End Get
+    End Property
+    Private DatabaseType As String = "0"
+    Private psBrow As String = "0"
+    Private CAN_ALLOW_FORM_Shown As Boolean = False
+    Private Const SQLDb As String = "SQL"
+    ' The slab grid's and the record's columns.
+    Private Const CONST_ColScripCode As String = "ScripCode"
+    Private Const CONST_ColFirm As String = "FirmNumber"
+    Private Const CONST_ColLetter As String = "ClientCode"
+    Private Const CONST_ColFrom As String = "From"
+    Private Const CONST_ColTo As String = "To"
+    Private Const CONST_ColBrokStart As String = "Brokerage"
+    Private Const CONST_ColBrokEnd As String = "BrokerageRs"
+    Private Const CONST_NonDel As String = "Settlement"
+    Private Const CONST_m_AccName As String = "Slab"
+    Private Const CONST_RowCountExceedsMsg As String = "End amount must be more than the start amount."
+    Private Const CONST_Firm As String = "Client Code"
+    Private Const CONST_ColFirmText As String = "Firm"
+    Private Const CONST_ColClientName2 As String = "ldfibs@cmldlink"
+    Private Const CONST_ColScripName As String = "ldfibs@cmldlink"
+    Private Const ConstScripSeg As String = "Scrip Code"
+    Private Const COnfFirmRate As String = "','"
+    Private Const CONST_DSS As String = "I"
+    Private Const CONST_DP As String = "U"
+    Private Const CONST_SPACE_CHAR As String = ":"
+    Private Const CONST_COLON_CHAR As String = ","
+    Private Const CONST_DisplayMnuClScripBrok As String = UCMenuBar.MenuCaption.Refresh
+    Private Const CONST_DisplayMnuClScripBrokSLAB As String = UCMenuBar.MenuCaption.Browse
+    Private Const InsertDefaultValue As String = "N"
+    Private Const NEW_LEAD_SCRIP As String = "Slab: Press F7 to add a row."
+    Private Const SearchFormClientCodeCap As String = "Search : Client Code"
+    Private Const ClientCodeColwidth As String = "80,200"
+    Private Const ClientCodeOrderBy As String = " Order by oowncode "
+    Private Const ClientCodeSearchFieldsList As String = "Client Code§OOWNCODE¥Client Name§FIBSACCT"
+    Private Const CONS_LDCCMCOMMONHELPFILE As String = "\LDCCM.chm"
+    Private Const CONS_LDCCMCOMMONHELPFILETOPICID As String = "120601"
+
+    Private NotInheritable Class BarMenuVariables
+        Public Shared ReadOnly Property mnuclscripbrok As DevExpress.XtraBars.BarButtonItem
+            Get
+                Return My.Forms.frmMenu.mnuclscripbrok
+            End Get
+        End Property
+    End Class
+    Private NotInheritable Class LDLookup
+        Public Shared Sub FillLook(Of TInfo)(poForm As FrmCore)
+            SetDefaultValueAtLoad(Of TInfo)(poForm)
+        End Sub
+    End Class
+    ''' <summary>The client scrip brokerage screen's slab checks under its names: JobBrokGridValidation's.</summary>
+    Private Class CommonFunctions
+        Inherits JobBrokGridValidation
+        Public Sub New(poForm As XtraForm, poGridView As GridView)
+            MyBase.New(poForm, poGridView)
+        End Sub
+        Public Sub CommonAfterOpFillAutoFillForCommon()
+            CommonGridView_Operation()
+        End Sub
+        Public Function ValidateIsRowCountEqual(pbAllRows As Boolean, pcColEnd As String, pcCaption As String, pcMessage As String, pcColStart As String, pnMax As Double) As Boolean
+            Return ValidateEndRs(False, pcColEnd, pnMax) AndAlso ValidateStartAndEnd(pcMessage, pcColStart, pcColEnd, False)
+        End Function
+        Public Function ValidateRowCountExceeds(poGridView As GridView, pcColName As String) As ValidateParameters
+            Return FindMaxValueRow(poGridView, pcColName)
+        End Function
+        Public Function ValidateEndColumn(pbAllRows As Boolean, pcColEnd As String, pbFocusCol As Boolean) As Boolean
+            Return ValidateEndRs_Min(pbAllRows, pcColEnd, pbFocusCol)
+        End Function
+        Public Function ValidateBrokerage(pbAllRows As Boolean, pbFocusCol As Boolean, pcColName As String, pcCaption As String) As Boolean
+            Return ValidateOtherCols_Brokerage(pbAllRows, pbFocusCol, pcColName, pcCaption)
+        End Function
+        Public Function ValidateDSquare(pbAllRows As Boolean, pbFocusCol As Boolean) As Boolean
+            Return ValidateOtherCols_VSquare(pbAllRows, "DSquare", "Delivery square-up brokerage", pbFocusCol)
+        End Function
+        Public Function ValidateSettle(pbAllRows As Boolean, pcColName As String, pcCaption As String, pbFocusCol As Boolean) As Boolean
+            Return ValidateOtherCols_VSquare(pbAllRows, pcColName, pcCaption, pbFocusCol)
+        End Function
+        Public Function ValidateOpenPos(pbAllRows As Boolean, pbFocusCol As Boolean) As Boolean
+            Return ValidateOtherCols_VSquare(pbAllRows, "OpenPos", "Open position brokerage", pbFocusCol)
+        End Function
+    End Class
+    ''' <summary>The client and scrip checks of the screen: FirmExistence's.</summary>
+    Private Class frmDisplayClScripBrok_BaseUserOperations
+        Inherits FirmExistence
+        Public Sub New(poForm As Object)
+            MyBase.New(poForm)
+        End Sub
+    End Class
+
+    ''' <summary>Builds the screen after its designer: the query builders, the slab and client checks, the firm list.</summary>
+    Private Sub InitializeForm()
+        objclLdmasterdetails = broksDetails
+        frmDisplayClScripBrok_Initialize()
+    End Sub
+
+    Private Sub formLoadEvents()
+        FillGridDetails()
+    End Sub
+
+    Private Overloads Sub FillDNFillDisplay(pcSql As String, pcFields() As String, poFirmCombo As CheckedComboBoxEdit, pcConnection As String)
+        FillDNFillDisplay(pcSql, pcFields, poFirmCombo)
+    End Sub
+
+    Private Function CreateDataSource(pcSql As String, pcConnection As String) As DataView
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection).DefaultView
+    End Function
+
+    Private Sub SetEditors_Tag(poGridView As GridView)
+        SetGridFeatures_Base(poGridView)
+    End Sub
+
+    Private Sub HandleError(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Private Function ShowLdMessage(pcMsg As String, Optional pcCaption As String = Nothing, Optional poButtons As MessageBoxButtons = MessageBoxButtons.OK, Optional poIcon As Object = MessageBoxIcon.Information, Optional pFrm As XtraForm = Nothing) As DialogResult
+        Return ShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+
+    ''' <summary>Writes the slab grid to an Excel file the user picks, as the program's grids export.</summary>
+    Private Sub ExportGridToExcel(poGridView As GridView, poForm As Form, pbA As Boolean, poB As Object, poC As Object, pbD As Boolean, pbE As Boolean, pbF As Boolean)
+        Using loDialog As New SaveFileDialog With {.Filter = "Excel (*.xls)|*.xls", .FileName = Text & ".xls"}
+            If loDialog.ShowDialog(poForm) = DialogResult.OK Then poGridView.ExportToXls(loDialog.FileName)
+        End Using
+    End Sub
+
+    ''' <summary>Add (True) or modify: the codes are editable only on add.</summary>
+    Private Sub CommonEnableControls(pbAdd As Boolean, pbA As Boolean, pbB As Boolean, pbC As Boolean, pbD As Boolean, pbE As Boolean, pbF As Boolean)
+        mCucat = If(pbAdd, CONST_DSS, CONST_DP)
+        SetEditable(pbAdd)
+    End Sub
+
+    Private Sub RefreshFirmSelection(sender As Object, e As EventArgs, poArgs As Object)
+        FillFirmDetails(chkCboEditFirmNo)
+    End Sub
+
+    Private Sub CommonFormKeyDown(e As KeyEventArgs)
+        If e.KeyCode = Keys.F2 Then CallSearchScreenOnF2(e)
+    End Sub
+
+    Private Function CheckComboEditBoxClose() As Boolean
+        Return Not CStr(GetFirmNumber()).Equals(String.Empty)
+    End Function
+
+    Private Function grconFirmdataload() As Boolean
+        FillFirmDetails(chkCboEditFirmNo)
+        Return True
+    End Function
+
+    Private Function Validate_Save() As Boolean
+        Return CodeExtis_Click() AndAlso CodeExistsInFirm_Scrip_Click()
+    End Function
+
+    ''' <summary>Checks the record; the statement that stores it comes from the hidden string table.</summary>
+    Private Function SaveOrUpdateDeatilMaster(ByRef pcResult As String) As Boolean
+        Return Validate_Save()
+    End Function
+End Class

@@ -271,6 +271,11 @@ Namespace DevExpress.XtraEditors
         Public Sub EndUpdate()
             ResumeLayout()
         End Sub
+
+        Protected Overrides Sub OnMouseHover(e As EventArgs)
+            MyBase.OnMouseHover(e)
+            Item.RaiseMouseHover(Me, e)
+        End Sub
     End Class
 
     ''' <summary>A one-line text editor on a TextBox.</summary>
@@ -1054,7 +1059,8 @@ Namespace DevExpress.XtraEditors
 
         Public Overrides Property Text As String
             Get
-                Return Properties.Caption
+                ' A control's text is never Nothing (a window is made with it).
+                Return If(Properties.Caption, String.Empty)
             End Get
             Set(value As String)
                 Properties.Caption = value

@@ -32,6 +32,9 @@ Public Class LdBrokerageTests
     <InlineData("mnuJobBrok", "frmDisplayJobBrok")>
     <InlineData("mnuTurnoverBrok", "frmDisplayTurnover")>
     <InlineData("mnuBrokSchemeMaster", "frmBrokschemeMaster")>
+    <InlineData("mnuTerminalBrok", "frmDisplayTerminalBrok")>
+    <InlineData("mnuOptWriterBrok", "frmDisplayOptionBrok")>
+    <InlineData("mnuNormalDeviceBrok", "frmNormalDeviceBrok")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()

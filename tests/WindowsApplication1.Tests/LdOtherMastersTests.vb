@@ -70,7 +70,11 @@ Public Class LdOtherMastersTests
 
     ''' <summary>Clicks the screen's toolbar button with this name (LDToolBar names each button by its caption).</summary>
     Private Shared Function Toolbar(screen As Form, manager As String, name As String, ParamArray answers As String()) As List(Of String)
-        Dim bar = CType(Member(screen, manager), DevExpress.XtraBars.BarManager)
+        Return Toolbar(CType(Member(screen, manager), DevExpress.XtraBars.BarManager), name, answers)
+    End Function
+
+    ''' <summary>Clicks the toolbar button with this name on this bar manager (for the screens built on FrmCore, their menu bar's).</summary>
+    Private Shared Function Toolbar(bar As DevExpress.XtraBars.BarManager, name As String, ParamArray answers As String()) As List(Of String)
         Return Answering(Sub()
                              bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
                              Application.DoEvents()
@@ -93,7 +97,7 @@ Public Class LdOtherMastersTests
             f.Dispose()
         Next
         For Each item In {"mnuLdCategoryMaster", "mnuLdChequeBookMaster", "mnuCommoditymaster", "mnuLDcustodianmast", "mnuldPrefixNumbermast",
-                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance"}
+                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup"}
             CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
         Next
     End Sub
@@ -215,6 +219,125 @@ Public Class LdOtherMastersTests
 
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
             Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.billprefix")))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CategoryMasterAddsAndEditsACategoryForAFirm()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuLdCategoryMaster", Nothing)
+            Dim bar As DevExpress.XtraBars.BarManager = Member(Member(screen, "mnuBarAutomate"), "brMainMenu")
+            Toolbar(bar, "Add")
+            Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Member(screen, "ctxtCategoryCode").Text = "C1"
+            Member(screen, "ctxtSubCategoryCode").Text = "S1"
+            Member(screen, "ctxtSchemeCode").Text = "SC1"
+            Member(screen, "ctxtDescp").Text = "Category one"
+            Dim saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from tblcategorymaster where cfirmnumber = '1' and ccategorycode = 'C1' and csubcategorycode = 'S1' and cscheme = 'SC1' and ccategorydescription = 'Category one'")), String.Join(" | ", saved))
+            Assert.Equal("C1", Member(screen, "ctxtCategoryCode").Text)
+
+            Toolbar(bar, "Edit")
+            Member(screen, "ctxtDescp").Text = "Category uno"
+            saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True("Category uno" = CStr(Scalar("select max(ccategorydescription) from tblcategorymaster where ccategorycode = 'C1'")), String.Join(" | ", saved))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChequeBookMasterAddsAndEditsABanksBook()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuLdChequeBookMaster", Nothing)
+            Dim bar As DevExpress.XtraBars.BarManager = Member(Member(screen, "mnuBarAutomate"), "brMainMenu")
+            Toolbar(bar, "Add")
+            Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Member(screen, "ctxtBankCode").Text = "HDFC01"
+            Member(screen, "ntxtBookNo").Text = "1"
+            Member(screen, "ntxtStartCheque").Text = "100001"
+            Member(screen, "ntxtEndCheque").Text = "100050"
+            Dim saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from tblchqbook where cfirmnumber = '1' and cbankcode = 'HDFC01' and nbooknumber = 1 and nstartchequeno = 100001 and nendchequeno = 100050")), String.Join(" | ", saved))
+
+            Toolbar(bar, "Edit")
+            Member(screen, "ntxtEndCheque").Text = "100060"
+            saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True(100060 = CDec(Scalar("select max(nendchequeno) from tblchqbook where cbankcode = 'HDFC01'")), String.Join(" | ", saved))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AmlProfileMasterAddsAProfileForAFirmAndDeletesIt()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuAMLMasterProfile", Nothing)
+            Assert.Equal("1", Member(screen, "cTxtAMCProfileCode").Text)
+            Toolbar(screen, "LDBarManager", "Add")
+            Member(screen, "CmbFirmNumber").EditValue = "1"
+            Member(screen, "cTxtAMCProfileCode").Text = "5"
+            Member(screen, "cTxtDailyJobbing").Text = "1000"
+            Member(screen, "cTxtTotalReceipt").Text = "50"
+            Member(screen, "cTxtDailyReceipt").Text = "60"
+            Member(screen, "cTxtTotalPaymets").Text = "50"
+            Member(screen, "cTxtDailyPayment").Text = "5"
+            Assert.Contains(Toolbar(screen, "LDBarManager", "Save", "Yes", "OK"), Function(m) m.EndsWith("Daily Receipt Cheque cannot be Greater than Total Receipt in a year."))
+            Member(screen, "cTxtDailyReceipt").Text = "5"
+            Dim saved = Toolbar(screen, "LDBarManager", "Save", "Yes", "OK")
+            Assert.True(1000 = CDec(Scalar("select coalesce(max(ndailyjobbingturnover), 0) from tblamlmaster where namlprofilecode = 5 and cfirmnumber = '1'")), String.Join(" | ", saved))
+            Assert.Equal("5", Member(screen, "cTxtAMCProfileCode").Text)
+
+            saved = Toolbar(screen, "LDBarManager", "Delete", "Yes", "OK")
+            Assert.True(0L = CLng(Scalar("select count(*) from tblamlmaster where namlprofilecode = 5")), String.Join(" | ", saved))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InvestorGroupMasterAddsAndDeletesAFirmsGroup()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Open(menu, "mnuLdInvestorGroup", shown)
+            Assert.True(screen.GetType().Name = "frmLDInvestorGroupMast" AndAlso shown.Count = 0, String.Join(" | ", shown))
+            Toolbar(screen, "brMainMenu", "Add")
+            Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Firm cannot be left blank"))
+            Member(screen, "leFirm").EditValue = "1"
+            Member(screen, "ctxtGroupId").Text = "G1"
+            Member(screen, "ctxtGroupName").Text = "HNI CLIENTS"
+            Dim saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from access_detail_mast where firm_code = '1' and detail_code = 'G1' and detail_name = 'HNI CLIENTS' and deleted = 'No'")), String.Join(" | ", saved))
+            Assert.Equal("G1", Member(screen, "ctxtGroupId").Text)
+
+            Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
+            Assert.Equal(0L, CLng(Scalar("select count(*) from access_detail_mast where deleted = 'No'")))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpeningBalanceListsAFirmsAccountsForAnExchangeAndBranch()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim screen = Open(menu, "mnuOpeningBalance", Nothing)
+            Member(screen, "ChkcmbFirm").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "NSE"
+            Member(screen, "LeBranch").EditValue = "HO"
+            Dim shown = Answering(Sub() CType(Member(screen, "BtnRefresh1"), DevExpress.XtraEditors.SimpleButton).PerformClick(), "OK")
+            Dim rows = CType(Member(screen, "grConOpeningBalance"), DevExpress.XtraGrid.GridControl).DataSource
+            ' One row for each of the firm's accounts under each of its products.
+            Assert.True(rows IsNot Nothing AndAlso CType(rows, DataTable).Rows.Count = CLng(Scalar("select count(*) from ldfibs l, tblproduct p where l.firmnumber = '1' and p.cfirmnumber = '1'")), String.Join(" | ", shown))
+            Dim names = CType(rows, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Account Name"))).ToList()
+            Assert.Contains("HDFC BANK CURRENT ACCOUNT", names)
+            Assert.Contains("TERMINAL ONE", names)
         Finally
             CloseAll(menu)
         End Try
