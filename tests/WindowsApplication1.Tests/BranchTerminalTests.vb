@@ -383,10 +383,6 @@ Public Class BranchTerminalTests
         Dim shownAddress As String = Nothing
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
-                               ' The messages the screen shows on opening are closed as the user does.
-                               For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso TypeOf f IsNot WindowsApplication1.FrmCommonBrowse).ToList()
-                                   box.Close()
-                               Next
                                Dim browse = Application.OpenForms.OfType(Of WindowsApplication1.FrmCommonBrowse)().FirstOrDefault()
                                If browse Is Nothing OrElse Not browse.Visible Then Return
                                ' The user presses Enter on the first address listed.
