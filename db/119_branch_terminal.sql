@@ -375,3 +375,70 @@ BEGIN
                                  WHEN 'U' THEN '99~Record Updated Successfully'
                                  ELSE '99~Record Deleted Successfully' END;
 END $$;
+
+-- Branch activation (frmBranchActivation): an operator's login through the internet client (its branch, Y/N, sub-HO,
+-- login type), and what the operator may see: the branches, the brokerage codes and the dummy clients (profiles) of
+-- the three files the screen writes, or for the code-mapping login types (introducer, dealer, ...) their own codes.
+CREATE TABLE zensatro.tblccminternetuser (
+  coperator varchar(100) PRIMARY KEY, cbranchcode varchar(20), callowccmlogin varchar(1), nsubsho numeric(1),
+  clogintype varchar(20), cpassword varchar(100));
+CREATE TABLE zensatro.tblccmieuserprofile (coperator varchar(100), cclientcode varchar(20), naccounttype numeric, callowprofile varchar(1));
+ALTER TABLE zensatro.tblccmieother ADD COLUMN clogintype varchar(20);
+
+-- The back office's brokerage masters, whose codes branch activation lists for the ticked firms.
+CREATE TABLE ldbo.jobmast (firmnumber varchar(10), brokcode varchar(20), ncontractbrok numeric, cminbothside varchar(1));
+CREATE TABLE ldbo.delmast (firmnumber varchar(10), brokcode varchar(20));
+CREATE TABLE ldbo.turnoverbrokmast (firmnumber varchar(10), brokcode varchar(20));
+CREATE TABLE ldbo.tblcarryforwardbrokmaster (cfirmnumber varchar(10), cbrokcode varchar(20));
+CREATE TABLE ldbo.tblclientchargesmaster (cfirmnumber varchar(10), cchargecode varchar(20));
+INSERT INTO ldbo.jobmast (firmnumber, brokcode) VALUES ('1', 'JOB01');
+INSERT INTO ldbo.delmast (firmnumber, brokcode) VALUES ('1', 'DEL01');
+
+-- A branch user whose logins branch activation sets.
+INSERT INTO zensatro.tbluserlevel (coperator, cuserlevel) VALUES ('BRANCHUSER', 'U');
+
+-- The screen sends the operator, branch and flags, and the names of its files (each line's fields end in "|", a
+-- "||||" line ends each file) that it put into the import folder icfiledirectory; read as the other procedures
+-- read theirs (read_import_file, db/121), each line's fields split at "|". The operator's rows are replaced by
+-- the files' rows; check boxes come as 1/0 and are kept as Y/N, as the screen reads them back.
+CREATE PROCEDURE zensatro.sp_branchactivation(OUT oresult varchar, IN icuact varchar, IN icoperator varchar, IN icbranchcode varchar,
+  IN icallowlogin varchar, IN icsubbranch varchar, IN icpassword varchar, IN icfilename varchar, IN icusrbrokfile varchar,
+  IN icusrdummyprofile varchar, IN icfiledirectory varchar, IN iclogintype varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcop varchar := upper(trim(icoperator));
+  lctype varchar := upper(trim(iclogintype));
+  f text[];
+BEGIN
+  IF coalesce(lcop, '') = '' THEN oresult := '98Operator Name cannot be Empty'; RETURN; END IF;
+  IF upper(icuact) <> 'I' THEN oresult := '98Error: unknown mode ' || coalesce(icuact, ''); RETURN; END IF;
+  DELETE FROM zensatro.tblccminternetuser WHERE upper(coperator) = lcop;
+  INSERT INTO zensatro.tblccminternetuser (coperator, cbranchcode, callowccmlogin, nsubsho, clogintype, cpassword)
+  VALUES (lcop, trim(icbranchcode), icallowlogin, CASE WHEN icsubbranch = 'Y' THEN 1 ELSE 0 END, lctype, nullif(trim(icpassword), ''));
+  IF lctype IN ('INTRODUCER', 'TEAMLEADER', 'DEALER', 'FAMILY', 'SUB-FAMILY', 'RM') THEN
+    DELETE FROM zensatro.tblccmieother WHERE upper(coperator) = lcop AND clogintype = lctype;
+    FOR f IN SELECT string_to_array(array_to_string(r, ','), '|') FROM zensatro.read_import_file(icfiledirectory, icfilename) r LOOP
+      CONTINUE WHEN trim(f[1]) = '';
+      INSERT INTO zensatro.tblccmieother (coperator, cowncode, callowlogin, clogintype) VALUES (lcop, trim(f[1]), trim(f[3]), lctype);
+    END LOOP;
+  ELSE
+    DELETE FROM zensatro.tblccmiesubbranch WHERE upper(coperator) = lcop;
+    FOR f IN SELECT string_to_array(array_to_string(r, ','), '|') FROM zensatro.read_import_file(icfiledirectory, icfilename) r LOOP
+      CONTINUE WHEN trim(f[1]) = '';
+      INSERT INTO zensatro.tblccmiesubbranch (coperator, cbranchcode, callowdplogin) VALUES (lcop, trim(f[1]), trim(f[3]));
+    END LOOP;
+    DELETE FROM zensatro.tblccmieuserbrok WHERE upper(coperator) = lcop;
+    FOR f IN SELECT string_to_array(array_to_string(r, ','), '|') FROM zensatro.read_import_file(icfiledirectory, icusrbrokfile) r LOOP
+      CONTINUE WHEN trim(f[1]) = '';
+      INSERT INTO zensatro.tblccmieuserbrok (coperator, cfirmnumber, cbrokstring, cbrokcode, callowbrok)
+      VALUES (lcop, trim(f[1]), trim(f[2]), trim(f[3]), CASE WHEN trim(f[4]) = '1' THEN 'Y' ELSE 'N' END);
+    END LOOP;
+    DELETE FROM zensatro.tblccmieuserprofile WHERE upper(coperator) = lcop;
+    FOR f IN SELECT string_to_array(array_to_string(r, ','), '|') FROM zensatro.read_import_file(icfiledirectory, icusrdummyprofile) r LOOP
+      CONTINUE WHEN trim(f[1]) = '';
+      INSERT INTO zensatro.tblccmieuserprofile (coperator, cclientcode, naccounttype, callowprofile)
+      VALUES (lcop, trim(f[1]), nullif(trim(f[2]), '')::numeric, CASE WHEN trim(f[3]) = '1' THEN 'Y' ELSE 'N' END);
+    END LOOP;
+  END IF;
+  oresult := '99Branch Activation Saved Successfully';
+END $$;

@@ -77,7 +77,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     ''' <summary>An FTP server on 127.0.0.1:2121 that stores each uploaded file in the import folder.</summary>
-    Private NotInheritable Class FtpReceiver
+    Friend NotInheritable Class FtpReceiver
         Implements IDisposable
         Private ReadOnly _listener As New TcpListener(IPAddress.Loopback, 2121)
         Public ReadOnly Received As New List(Of String)

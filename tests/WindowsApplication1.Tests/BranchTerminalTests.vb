@@ -406,6 +406,65 @@ Public Class BranchTerminalTests
         Assert.Equal("10.0.0.1", shownAddress)
     End Sub
 
+    ''' <summary>Runs the control's own handler of that event (OnKeyDown, OnValidating, ...) as the user's key or leaving the box does.</summary>
+    Private Shared Sub Raise(box As Control, handler As String, e As EventArgs)
+        GetType(Control).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Branch activation: the user's branch and brokerage code ticked for its firm go to Sp_BranchActivation in the files
+    ''' the screen sends by FTP into the database's import folder, and are shown ticked when the user is loaded again.
+    ''' </summary>
+    <Fact>
+    Public Sub BranchActivationSavesTheTickedBranchesThroughItsFiles()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            LogIn()
+            Dim menu As New WindowsApplication1.frmMenu()
+            Dim branches As New List(Of String), brokerages As New List(Of String)
+            Dim shown = AnsweringYes(Sub()
+                                         menu.Show()
+                                         Dim screen = OpenFromMenu(menu, "mnubractivation")
+                                         For pass = 1 To 2
+                                             Dim user = Field(Of Control)(screen, "ctxtOperatorname")
+                                             user.Text = "BRANCHUSER"
+                                             Raise(user, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                             Raise(user, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                                             Dim branch = Field(Of Control)(screen, "ctxtBranchCode")
+                                             branch.Text = "HO"
+                                             Raise(branch, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                                             Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFirmDetail").SetRowCellValue(0, "NSEL", 1)
+                                             Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                             Dim branchGrid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBranchActivation")
+                                             Dim brokGrid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwuserbrokerage")
+                                             If pass = 1 Then
+                                                 ' The user ticks the branch HO and the jobbing code; the delivery code stays unticked.
+                                                 For r = 0 To branchGrid.RowCount - 1
+                                                     If CStr(branchGrid.GetRowCellValue(r, "CBRANCHCODE")) = "HO" Then branchGrid.SetRowCellValue(r, "CALLOWDPLOGIN", "Y")
+                                                 Next
+                                                 For r = 0 To brokGrid.RowCount - 1
+                                                     If CStr(brokGrid.GetRowCellValue(r, "CBROKCODE")) = "JOB01" Then brokGrid.SetRowCellValue(r, "CALLOWBROK", 1)
+                                                 Next
+                                                 Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick()
+                                             Else
+                                                 For r = 0 To branchGrid.RowCount - 1
+                                                     branches.Add(branchGrid.GetRowCellValue(r, "CBRANCHCODE") & "/" & branchGrid.GetRowCellValue(r, "CALLOWDPLOGIN"))
+                                                 Next
+                                                 For r = 0 To brokGrid.RowCount - 1
+                                                     brokerages.Add(brokGrid.GetRowCellValue(r, "CBROKCODE") & "/" & CInt(brokGrid.GetRowCellValue(r, "CALLOWBROK")))
+                                                 Next
+                                             End If
+                                         Next
+                                         screen.Dispose()
+                                         menu.Hide()
+                                     End Sub)
+            Assert.True(shown.Any(Function(m) m.EndsWith("::Branch Activation Saved Successfully")), String.Join(vbLf, shown))
+            Assert.Equal(3, ftp.Received.Count)
+            Assert.Contains("HO/Y", branches)
+            Assert.Contains("JOB01/1", brokerages)
+            Assert.Contains("DEL01/0", brokerages)
+        End Using
+    End Sub
+
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
     Private Shared Function Texts(c As Control) As String
         Dim fi = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
