@@ -197,7 +197,8 @@ BEGIN
 END $$;
 
 -- CM Proof Master (the proof groups: their document date type D/E/O and KRA entity) and CM Document Master (the
--- documents of each proof; the uploaded format's bytes stay empty here, the file goes to the FTP host).
+-- documents of each proof; the uploaded format's bytes stay empty here, the file goes to the FTP host). Delete
+-- sends the first six arguments only.
 CREATE TABLE zensatro.tblcmproof (cproofid varchar(10) PRIMARY KEY, cproofdesc varchar(100), cdocdatetype varchar(1), ckracategory varchar(1));
 CREATE PROCEDURE zensatro.sp_groupdocument(OUT oresult varchar, IN icuact varchar, IN icgroupcode varchar, IN icgroupdescription varchar,
   IN icdatetype varchar, IN ickraentity varchar)
@@ -211,7 +212,7 @@ END $$;
 CREATE TABLE zensatro.tblcmdocument (ndocumentid numeric(10) PRIMARY KEY, cproofid varchar(10), cdocumentcode varchar(10),
   cdocumentdesc varchar(100), cuploadformat varchar(1), cfilename varchar(200), pdocformat bytea);
 CREATE PROCEDURE zensatro.sp_document(OUT oresult varchar, IN icuact varchar, IN icproofid varchar, IN icdocumentcode varchar,
-  IN icdocumentdesc varchar, IN indocumentid numeric, IN icuploadformat varchar, IN icfilename varchar)
+  IN icdocumentdesc varchar, IN indocumentid numeric, IN icuploadformat varchar DEFAULT NULL, IN icfilename varchar DEFAULT NULL)
 LANGUAGE plpgsql AS $$
 BEGIN
   IF upper(icuact) = 'I' THEN
@@ -373,3 +374,10 @@ $$;
 -- The product and the proof that the sub-product and CM document screens offer in their look-ups.
 INSERT INTO zensatro.tblproduct (cproductcode, cproductname) VALUES ('CASH', 'Cash Market');
 INSERT INTO zensatro.tblcmproof (cproofid, cproofdesc, cdocdatetype, ckracategory) VALUES ('POI', 'Proof of Identity', 'D', 'A');
+
+-- The CDSL back office's company row (dpCdsl.tblCompanymaster@cmcdsllink) whose DP id Profile Setting reads after a save.
+CREATE SCHEMA IF NOT EXISTS dpcdsl;
+GRANT USAGE ON SCHEMA dpcdsl TO dba;
+CREATE TABLE IF NOT EXISTS dpcdsl.tblcompanymaster (ndpid numeric, nfirmnumber numeric);
+GRANT ALL ON dpcdsl.tblcompanymaster TO dba;
+INSERT INTO dpcdsl.tblcompanymaster (ndpid, nfirmnumber) SELECT 12000000, 1 WHERE NOT EXISTS (SELECT 1 FROM dpcdsl.tblcompanymaster);

@@ -257,4 +257,44 @@ Public Class OtherMastersTests
         Leave((screen, button))
         Assert.True(shown.Count = 0, String.Join(" | ", shown))
     End Sub
+
+    ''' <summary>Profile Setting: edit the slab display and the number of checkers, test the connections, save.</summary>
+    <Fact>
+    Public Sub ProfileSettingSavesAfterItsConnectionTest()
+        Dim opened = Me.Opened("ProfileInfo", "frmProfileSetting")
+        Dim screen = opened.Screen
+        Try
+            Click(screen, "Edit")
+            Type(screen, "ctxtDisplaySlab", "Y")
+            Type(screen, "ntxtNoofCheckers", "2")
+            Click(screen, "Connect", DialogResult.OK)
+            Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, Click(screen, "Save"))
+            Dim stored = Rows("select cshowjobbingbrokerage, nnumberofcheckers, cldusername from tblprofile")
+            Assert.Equal({"Y", "2", "CCMADMIN"}, {CStr(stored.Rows(0)(0)), CStr(stored.Rows(0)(1)), CStr(stored.Rows(0)(2))})
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>CM Document Master: add a document of a proof and save, find it with Browse, delete it.</summary>
+    <Fact>
+    Public Sub DocumentIsAddedFoundAndDeletedThroughItsToolbar()
+        Dim opened = Me.Opened("mnudocmaster", "frmCmMaster")
+        Dim screen = opened.Screen
+        Try
+            Click(screen, "Add")
+            CType(Member(screen, "leDocumenttype"), DevExpress.XtraEditors.BaseEdit).EditValue = "POI"
+            Type(screen, "ctxtDocumentCode", "PAN")
+            Type(screen, "ctxtDocumentDescription", "PAN card")
+            Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Click(screen, "Save"))
+            Assert.Equal("PAN card", CStr(Rows("select cdocumentdesc from tblcmdocument where cproofid = 'POI' and cdocumentcode = 'PAN'").Rows(0)(0)))
+
+            Click(screen, "Browse", pick:="1")
+            Assert.Equal("PAN", CStr(Member(screen, "ctxtDocumentCode").Text))
+            Click(screen, "Delete")
+            Assert.Equal(0, Rows("select 1 from tblcmdocument").Rows.Count)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
 End Class
