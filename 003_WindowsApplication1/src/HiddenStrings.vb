@@ -2,6 +2,11 @@
 ' gives the string at offset n of that table, 008's Resources.StringResources, which is not in the repository, so
 ' every lookup gives Nothing (README, Hidden strings). Nothing here decodes: a reader only hands the offset on.
 Namespace Global.A
+    Friend NotInheritable Class StringResources
+        Public Shared Function GetString(ByVal n As Integer) As String
+            Return Global.Resources.StringResources.ReadString(n)
+        End Function
+    End Class
     Friend NotInheritable Class ccdeda7cb7de18ad0e3a33e70934b377d
         Public Shared Function cda349dbc7c82f72eec74e03f8d61da9b(ByVal n As Integer) As String
             Return Global.Resources.StringResources.ReadString(n)
@@ -10,7 +15,7 @@ Namespace Global.A
 End Namespace
 
 Namespace Global
-    Public NotInheritable Class StringTable
+    Public Class StringTable
         Public Shared Function GetString(ByVal n As Integer) As String
             Return Global.Resources.StringResources.ReadString(n)
         End Function
@@ -58,5 +63,69 @@ Namespace Global
         Public Function DecodeString(ByVal n As Integer) As String
             Return StringTable.GetString(n)
         End Function
+        Public Function AT(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function LRS(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function getRes(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function DisplayMessage(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
     End Module
 End Namespace
+
+Namespace Global
+    ' The account group master's role names and help topics, read by offset from the hidden table.
+    Public NotInheritable Class ChZennorio
+        Public Shared ReadOnly Property ChZENNORIO1483 As String
+            Get
+                Return StringTable.GetString(1483)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO1484 As String
+            Get
+                Return StringTable.GetString(1484)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO1485 As String
+            Get
+                Return StringTable.GetString(1485)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO1486 As String
+            Get
+                Return StringTable.GetString(1486)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO2160 As String
+            Get
+                Return StringTable.GetString(2160)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO12102 As String
+            Get
+                Return StringTable.GetString(12102)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO21120 As String
+            Get
+                Return StringTable.GetString(21120)
+            End Get
+        End Property
+        Public Shared ReadOnly Property ChZENNORIO21121 As String
+            Get
+                Return StringTable.GetString(21121)
+            End Get
+        End Property
+    End Class
+End Namespace
+
+' clsletter.4.vb imports the reader as WindowsApplication1.StringTable and calls GetString on its own: the same
+' readers, under the project's namespace.
+Public NotInheritable Class StringTable
+    Inherits Global.StringTable
+End Class

@@ -33,16 +33,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnurptutifatca_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutifatca.ItemClick
-        Call MainformDisplay()
-        ' A new report form is created per click, and this menu item is never disabled, so each
-        ' click opens another window.
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 31
-        frm.Show()
-    End Sub
-
     Private Sub ClientInfoforacchange_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ClientInfoforacchange.ItemClick
         pCalledFromQuickSearch = False
         ' These globals are set before FrmClientMaster_New is shown. The related menu entries are
@@ -107,21 +97,6 @@ Partial Public Class frmMenu
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
-    End Sub
-
-    Private Sub mnuLdBackOfficeTerminal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdBackOfficeTerminal.ItemClick
-        Call MainformDisplay()
-        FrmLdBackOfficeTerminal.MdiParent = Me
-        FrmLdBackOfficeTerminal.Show()
-        mnuLdBackOfficeTerminal.Enabled = False
-
-    End Sub
-
-    Private Sub mnuLdCTCLTerminal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdCTCLTerminal.ItemClick
-        Call MainformDisplay()
-        FrmLDCTCLTerminal.MdiParent = Me
-        FrmLDCTCLTerminal.Show()
-        mnuLdCTCLTerminal.Enabled = False
     End Sub
 
     Private Sub mnuCDSLCourierMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLCourierMaster.ItemClick

@@ -26,18 +26,6 @@ Partial Public Class frmMenu
         mnuClientFeesMidification.Enabled = False
     End Sub
 
-    Private Sub mnuCTCLTermMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCTCLTermMast.ItemClick
-        MainformDisplay()
-        ' A form cannot be both an MDI container and an MDI child. Setting MdiParent while
-        ' IsMdiContainer is True throws ArgumentException, so IsMdiContainer has to be cleared
-        ' first.
-        FrmLDGCTCLTerminalMast.IsMdiContainer = False
-        FrmLDGCTCLTerminalMast.MdiParent = Me
-        FrmLDGCTCLTerminalMast.Show()
-        mnuCTCLTermMast.Enabled = False
-
-    End Sub
-
     Private Sub mnuCDSLDebarredEntityMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLDebarredEntityMast.ItemClick
         MainformDisplay()
         ' Forms built with New get their depository through DpDetail. Each click makes a fresh
@@ -174,26 +162,6 @@ Partial Public Class frmMenu
         frmHolidayMaster.nHolidayindex = 3
         frmHolidayMaster.Show()
         mnuNSDLHolidayMaster.Enabled = False
-    End Sub
-
-    Private Sub mnucdslpledgeemaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucdslpledgeemaster.ItemClick
-        MainformDisplay()
-        frmPledgePreference.MdiParent = Me
-        ' The CDSL and NSDL pledgee items share the default instance of frmPledgePreference and
-        ' pass 2 and 3. No handler in this file sets 1.
-        frmPledgePreference.nPledgeindex = 2
-        frmPledgePreference.Show()
-        mnucdslpledgeemaster.Enabled = False
-    End Sub
-
-    Private Sub mnunsdlpledgeemaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlpledgeemaster.ItemClick
-        MainformDisplay()
-        frmPledgePreference.MdiParent = Me
-        ' This shares the form object with the CDSL pledgee item, so whichever index was set last
-        ' is the one the form holds.
-        frmPledgePreference.nPledgeindex = 3
-        frmPledgePreference.Show()
-        mnunsdlpledgeemaster.Enabled = False
     End Sub
 
     Private Sub MnuCDSLRejectioMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MnuCDSLRejectioMaster.ItemClick
@@ -344,39 +312,11 @@ Partial Public Class frmMenu
         mnuldNbfcPoaslipmast.Enabled = False
     End Sub
 
-    Private Sub mnuLDRiskProfileMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDRiskProfileMaster.ItemClick
-        MainformDisplay()
-        frmLDRiskProfileMast.MdiParent = Me
-        frmLDRiskProfileMast.Show()
-        mnuLDRiskProfileMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuldPrefixNumbermast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldPrefixNumbermast.ItemClick
-        MainformDisplay()
-        frmLDPrefixMast.MdiParent = Me
-        frmLDPrefixMast.Show()
-        mnuldPrefixNumbermast.Enabled = False
-    End Sub
-
-    Private Sub mnuAMLMasterProfile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAMLMasterProfile.ItemClick
-        MainformDisplay()
-        FrmLDAMLMasterProfile.MdiParent = Me
-        FrmLDAMLMasterProfile.Show()
-        mnuAMLMasterProfile.Enabled = False
-    End Sub
-
     Private Sub mnuLDISINMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDISINMaster.ItemClick
         MainformDisplay()
         FrmLDISINMaster.MdiParent = Me
         FrmLDISINMaster.Show()
         mnuLDISINMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuLDcustodianmast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDcustodianmast.ItemClick
-        MainformDisplay()
-        frmLDCustodianMaster.MdiParent = Me
-        frmLDCustodianMaster.Show()
-        mnuLDcustodianmast.Enabled = False
     End Sub
 
     Private Sub mnuLdPoaCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdPoaCategoryMaster.ItemClick
@@ -393,56 +333,11 @@ Partial Public Class frmMenu
         mnuLdEmployerMaster.Enabled = False
     End Sub
 
-    Private Sub mnuLdCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdCategoryMaster.ItemClick
-        MainformDisplay()
-        FrmLDCategoryMaster.MdiParent = Me
-        FrmLDCategoryMaster.Show()
-        mnuLdCategoryMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuNeatTerminalRegistration_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNeatTerminalRegistration.ItemClick
-        MainformDisplay()
-        FrmNeatTerminalRegistration.MdiParent = Me
-        FrmNeatTerminalRegistration.Show()
-        mnuNeatTerminalRegistration.Enabled = False
-    End Sub
-
-    Private Sub mnuLdInvestorGroup_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdInvestorGroup.ItemClick
-        MainformDisplay()
-        frmLDInvestorGroupMast.MdiParent = Me
-        frmLDInvestorGroupMast.Show()
-        mnuLdInvestorGroup.Enabled = False
-    End Sub
-
     Private Sub mnuLDPledgeeMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDPledgeeMast.ItemClick
         MainformDisplay()
         frmLDPledgeeMaster.MdiParent = Me
         frmLDPledgeeMaster.Show()
         mnuLDPledgeeMast.Enabled = False
-    End Sub
-
-    ''' <summary>
-    ''' The method name does not match the item. The Handles clause binds it to mnuldBulkBrokUpdate.
-    ''' </summary>
-    Private Sub mnuldclbrokchangefile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBulkBrokUpdate.ItemClick
-        MainformDisplay()
-        frmLDBulkBrokUpdate.MdiParent = Me
-        frmLDBulkBrokUpdate.Show()
-        mnuldBulkBrokUpdate.Enabled = False
-    End Sub
-
-    Private Sub mnuLdFiiIcXlsFieldMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdFiiIcXlsFieldMaster.ItemClick
-        MainformDisplay()
-        FrmLdFiiIcXlsFieldMaster.MdiParent = Me
-        FrmLdFiiIcXlsFieldMaster.Show()
-        mnuLdFiiIcXlsFieldMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuLdChequeBookMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdChequeBookMaster.ItemClick
-        MainformDisplay()
-        FrmLDChequeBookMast.MdiParent = Me
-        FrmLDChequeBookMast.Show()
-        mnuLdChequeBookMaster.Enabled = False
     End Sub
 
     Private Sub mnuSlipBookDetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSlipBookDetails.ItemClick
@@ -457,13 +352,6 @@ Partial Public Class frmMenu
         FrmLDProspectiveClientMaster.MdiParent = Me
         FrmLDProspectiveClientMaster.Show()
         mnuProspectiveClientMast.Enabled = False
-    End Sub
-
-    Private Sub mnuOpeningBalance_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOpeningBalance.ItemClick
-        MainformDisplay()
-        FrmLDOpeningBalance.MdiParent = Me
-        FrmLDOpeningBalance.Show()
-        mnuOpeningBalance.Enabled = False
     End Sub
 
 End Class

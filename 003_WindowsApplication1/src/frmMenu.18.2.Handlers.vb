@@ -66,19 +66,6 @@ Partial Public Class frmMenu
         mnuRecieptExport.Enabled = False
     End Sub
 
-    Private Sub mnuReEkycDataUpdateReport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuReEkycDataUpdateReport.ItemClick
-        ' Each click creates a new frmRptAll, so several report windows can be open at once. This
-        ' item is never disabled.
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        ' pnMenuIndex selects which report frmRptAll shows. Each report command in this file sets
-        ' its own value, from 57 to 64, before Show.
-        frmrptall.pnMenuIndex = 57
-        frmrptall.Show()
-
-    End Sub
-
     Private Sub mnuKRAstatusUpdate_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuKRAstatusUpdate.ItemClick
         Const cModule As String = "KRAstatusUpdate"
         Const cModule1 As String = ""
@@ -103,14 +90,6 @@ Partial Public Class frmMenu
         mnuUCCmismatch.Enabled = False
     End Sub
 
-    Private Sub mnurptckycmodify_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnurptckycmodify.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 58
-        frmrptall.Show()
-    End Sub
-
     Private Sub mnuimpNSDLCorporateSign_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuimpNSDLCorporateSign.ItemClick
         Const cModule As String = "IMPNSDLCORPOSIGN"
         Const cModule1 As String = ""
@@ -119,28 +98,6 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "NSDL Corporate Signatory Import"
         frmImpData.Show()
         mnuimpNSDLCorporateSign.Enabled = False
-    End Sub
-
-    Private Sub mnuDomainname_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDomainname.ItemClick
-        Const cModule As String = "Domainname"
-        Const cModule1 As String = ""
-        If Checkrole(cModule, cModule1) = False Then Exit Sub
-        FrmDomainName.MdiParent = Me
-        FrmDomainName.Show()
-        mnuDomainname.Enabled = False
-    End Sub
-
-    Private Sub mnuAutoSMSsetting_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuAutoSMSsetting.ItemClick
-        frmAutosmsmailsetting.MdiParent = Me
-        frmAutosmsmailsetting.Show()
-        mnuAutoSMSsetting.Enabled = False
-    End Sub
-
-    Private Sub mnurptautosmsemaillog_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnurptsmsemaillog.ItemClick
-        Dim frmrptall As New frmRptAll
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 59
-        frmrptall.Show()
     End Sub
 
     Private Sub mnuinstclmastnew_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuinstclmastnew.ItemClick
@@ -185,12 +142,6 @@ Partial Public Class frmMenu
         mnuCKYCConsentsetting.Enabled = False
     End Sub
 
-    Private Sub mnuDishonorExport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDishonorExport.ItemClick
-        frmDishonorEntry.MdiParent = Me
-        frmDishonorEntry.Show()
-        mnuDishonorExport.Enabled = False
-    End Sub
-
     Private Sub mnuEstamping_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuEstamping.ItemClick
 
         Const cModule As String = "Estampingexport"
@@ -221,38 +172,6 @@ Partial Public Class frmMenu
         mnuNachImp.Enabled = False
     End Sub
 
-    Private Sub mnuDocumentDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDocumentDetails.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 60
-        frmrptall.Show()
-    End Sub
-
-    Private Sub mnurptClientBankDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnurptClientBankDetails.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 61
-        frmrptall.Show()
-    End Sub
-
-    Private Sub mnuRptBeneficiaryDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptBeneficiaryDetails.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 62
-        frmrptall.Show()
-    End Sub
-
-    Private Sub mnuRptStateChargesReport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptStateChargesReport.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 63
-        frmrptall.Show()
-    End Sub
-
     Private Sub mnuextrabrokexport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuextrabrokexport.ItemClick
         MainformDisplay()
         frmexpdata.MdiParent = Me
@@ -267,14 +186,6 @@ Partial Public Class frmMenu
         mnuLdClientImport.Enabled = False
     End Sub
 
-    Private Sub mnuRptPanVerifyDetail_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptPanVerifyDetail.ItemClick
-        Dim frmrptall As New frmRptAll
-
-        frmrptall.MdiParent = Me
-        frmrptall.pnMenuIndex = 64
-        frmrptall.Show()
-    End Sub
-
     Private Sub mnuCommDetailsMod_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCommDetailsMod.ItemClick
         ' The role key passed here is CommodityDetailsMod; the second argument is empty, as in
         ' most commands in this file.
@@ -284,13 +195,6 @@ Partial Public Class frmMenu
         frmCommodityDetMod.MdiParent = Me
         frmCommodityDetMod.Show()
         mnuCommDetailsMod.Enabled = False
-    End Sub
-
-    Private Sub mnuCommoditymaster_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCommoditymaster.ItemClick
-        frmCommoditymaster.MdiParent = Me
-        frmCommoditymaster.Show()
-        mnuCommoditymaster.Enabled = False
-
     End Sub
 
     Private Sub mnuPANReconimport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuPANReconimport.ItemClick

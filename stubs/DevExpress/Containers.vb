@@ -308,6 +308,8 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A list box over a list or a data source.</summary>
     Public Class ListBoxControl
         Inherits ListBox
+        ''' <summary>How the item under the mouse is drawn; the stand-in draws it as ListBox does.</summary>
+        Public Property HighlightedItemStyle As HighlightStyle
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
         Public Property SortOrder As SortOrder
@@ -821,6 +823,11 @@ Namespace DevExpress.XtraTab
         End Sub
         ''' <summary>When a middle click on a tab header fires; the stand-in's tabs take no middle clicks, so it is only held.</summary>
         Public Property TabMiddleClickFiringMode As TabMiddleClickFiringMode
+        ''' <summary>Whether the tab headers stretch over the control's width; the stand-in's headers keep their size, so it is only held.</summary>
+        Public Property HeaderAutoFill As DefaultBoolean
+        Public Property ShowHeaderFocus As DefaultBoolean
+        Public Property TabPageWidth As Integer
+        Public Property ToolTipController As ToolTipController
     End Class
 
     Public Enum TabMiddleClickFiringMode
@@ -1096,6 +1103,7 @@ Namespace DevExpress.XtraLayout
             Me.Control = control
             parent?.AddItem(Me)
         End Sub
+        Public Property AllowHide As Boolean = True
     End Class
 
     Public Class EmptySpaceItem
@@ -1193,6 +1201,11 @@ Namespace DevExpress.XtraLayout
             Items.Add(g)
             Return g
         End Function
+        ''' <summary>Raised when the group is shown (its tab page is selected).</summary>
+        Public Event Shown As EventHandler
+        Friend Sub RaiseShown()
+            RaiseEvent Shown(Me, EventArgs.Empty)
+        End Sub
     End Class
 
     Public Class GroupCaptionImageOptions
@@ -1213,8 +1226,20 @@ Namespace DevExpress.XtraLayout
         Inherits LayoutControlGroup
         Public ReadOnly Property TabPages As New LayoutItemCollection
         Public Property SelectedTabPage As LayoutControlGroup
+            Get
+                Return _selectedTabPage
+            End Get
+            Set(value As LayoutControlGroup)
+                Dim changed = value IsNot _selectedTabPage
+                _selectedTabPage = value
+                If changed Then value?.RaiseShown()
+            End Set
+        End Property
+        Private _selectedTabPage As LayoutControlGroup
         Public Property SelectedTabPageIndex As Integer
         Public Property ShowTabHeader As DefaultBoolean
+        Public Property HeaderOrientation As XtraTab.TabOrientation
+        Public Property MultiLine As DefaultBoolean
     End Class
 
     Public Class TabbedGroup
@@ -1400,4 +1425,20 @@ Namespace DevExpress.XtraLayout
 
     Public Class LayoutOptionsView
     End Class
+End Namespace
+
+Namespace DevExpress.XtraEditors
+    Public Enum HighlightStyle
+        [Default]
+        Standard
+        Skinned
+    End Enum
+End Namespace
+
+Namespace DevExpress.Export
+    Public Enum ClipboardMode
+        [Default]
+        PlainText
+        Formatted
+    End Enum
 End Namespace

@@ -129,6 +129,8 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         Public Property LineStyle As Drawing2D.DashStyle
+        Public Property ToolTip As String
+        Public Property ToolTipTitle As String
     End Class
 
     ''' <summary>A panel; BorderStyle is the editors' border kind.</summary>
@@ -188,6 +190,8 @@ Namespace DevExpress.XtraEditors
             e.Graphics.FillRectangle(SystemBrushes.ControlLight, 0, 0, Width, 19)
             TextRenderer.DrawText(e.Graphics, Text, font, New Point(4, 3), color)
         End Sub
+        ''' <summary>The frame the group is drawn with; the stand-in draws every style as its plain frame.</summary>
+        Public Property GroupStyle As Global.DevExpress.Utils.GroupStyle
     End Class
 
     ''' <summary>A push button.</summary>
@@ -233,6 +237,7 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        Public Property ShowToolTips As Boolean = True
     End Class
 
     Public Class SimpleButtonImageOptions

@@ -117,6 +117,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler Dgv.MouseDown, Sub(s, e) RaiseMouseDown(e)
             AddHandler Dgv.MouseUp, Sub(s, e) RaiseMouseUp(e)
             AddHandler Dgv.MouseMove, Sub(s, e) RaiseMouseMove(e)
+            AddHandler Dgv.MouseLeave, Sub(s, e) RaiseMouseLeave(e)
             AddHandler Dgv.GotFocus, Sub(s, e) RaiseGotFocus(e)
             AddHandler Dgv.LostFocus, Sub(s, e) RaiseLostFocus(e)
             AddHandler Dgv.CellMouseClick, Sub(s, e) OnCellMouseClick(e)
@@ -745,7 +746,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Widens a column to its header and cell texts.</summary>
         Friend Sub BestFitColumn(c As GridColumn)
-            Dim font = If(Dgv?.Font, Control.DefaultFont)
+            Dim font = If(Dgv?.Font, System.Windows.Forms.Control.DefaultFont)
             Dim w = TextRenderer.MeasureText(c.GetCaption, font).Width
             For h = 0 To Math.Min(RowCount, 1000) - 1
                 w = Math.Max(w, TextRenderer.MeasureText(GetRowCellDisplayText(h, CObj(c)), font).Width)
@@ -898,7 +899,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ColumnPanelRowHeight As Integer = -1
         Public Property CustomizationFormBounds As Rectangle
         Public ReadOnly Property GroupSummary As New GridColumnSummaryItemCollection
-        Public ReadOnly Property FormatConditions As New List(Of Object)
+        Public ReadOnly Property FormatConditions As New Global.DevExpress.XtraGrid.StyleFormatConditionCollection
         Public ReadOnly Property FormatRules As New List(Of Object)
         Public Event RowCellClick As RowCellClickEventHandler
         Public Event RowClick As RowClickEventHandler
@@ -1115,8 +1116,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
             SaveLayoutToStream(stream)
         End Sub
 
+        ''' <summary>Restores the layout the stream holds; a stream that holds no layout (no XML) leaves the columns as they are.</summary>
         Public Sub RestoreLayoutFromStream(stream As IO.Stream)
             If stream Is Nothing Then Return
+            Dim first = stream.ReadByte()
+            While first = 32 OrElse first = 9 OrElse first = 10 OrElse first = 13 OrElse first = &HEF OrElse first = &HBB OrElse first = &HBF
+                first = stream.ReadByte()
+            End While
+            If first <> AscW("<"c) Then Return
+            stream.Seek(-1, IO.SeekOrigin.Current)
             Dim t As New DataTable()
             t.ReadXml(stream)
             ApplyLayout(t)
@@ -1129,6 +1137,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>Saves the columns' order, width and visibility.</summary>
         Public Sub SaveLayoutToXml(path As String)
             LayoutTable().WriteXml(path, XmlWriteMode.WriteSchema)
+        End Sub
+
+        Public Sub SaveLayoutToXml(path As String, options As OptionsLayoutBase)
+            SaveLayoutToXml(path)
         End Sub
 
         Private Function LayoutTable() As DataTable
@@ -1166,7 +1178,31 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Public Property BestFitMaxRowCount As Integer = -1
+        Public Property ScrollStyle As ScrollStyleFlags
+        ''' <summary>Raised by a column's filter dialog, a filter's display text and each row's filter test; the stand-in filters through its DataView's RowFilter and shows no filter dialog, so it raises none of them.</summary>
+        Public Event CustomFilterDialog As CustomFilterDialogEventHandler
+        Public Event CustomFilterDisplayText As Global.DevExpress.XtraEditors.Controls.ConvertEditValueEventHandler
+        Public Event CustomRowFilter As Global.DevExpress.XtraGrid.Views.Base.RowFilterEventHandler
     End Class
+
+    Public Class CustomFilterDialogEventArgs
+        Inherits EventArgs
+        Public Sub New(column As GridColumn)
+            Me.Column = column
+        End Sub
+        Public ReadOnly Property Column As GridColumn
+        Public Property Handled As Boolean
+    End Class
+
+    Public Delegate Sub CustomFilterDialogEventHandler(sender As Object, e As CustomFilterDialogEventArgs)
+
+    ''' <summary>How a grid view scrolls while its scroll bar is dragged.</summary>
+    <Flags>
+    Public Enum ScrollStyleFlags
+        None = 0
+        LiveVertScroll = 1
+        LiveHorzScroll = 2
+    End Enum
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Base

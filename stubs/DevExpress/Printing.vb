@@ -115,6 +115,30 @@ Namespace DevExpress.XtraPrinting
         End Property
     End Structure
 
+
+    ''' <summary>The printing system of a printed link: it keeps the page breaks inserted into the document.</summary>
+    Public Class PrintingSystemBase
+        Public ReadOnly Property PageBreaks As New List(Of Single)
+        Public Sub InsertPageBreak(position As Single)
+            PageBreaks.Add(position)
+        End Sub
+    End Class
+
+    ''' <summary>The surface an area of a link is drawn on, with its printing system.</summary>
+    Public Class BrickGraphics
+        Public Sub New(printingSystem As PrintingSystemBase)
+            Me.PrintingSystem = printingSystem
+        End Sub
+        Public ReadOnly Property PrintingSystem As PrintingSystemBase
+    End Class
+
+    Public Class CreateAreaEventArgs
+        Inherits EventArgs
+        Public Sub New(graph As BrickGraphics)
+            Me.Graph = graph
+        End Sub
+        Public ReadOnly Property Graph As BrickGraphics
+    End Class
     Public Class PdfExportOptions
         Public Property Compressed As Boolean = True
         Public Property ShowPrintDialogOnOpen As Boolean
@@ -316,6 +340,12 @@ Namespace DevExpress.XtraPrinting.Drawing
             doc.Load(path)
             Text = doc.DocumentElement.SelectSingleNode("Text")?.InnerText
         End Sub
+
+        Public Sub SaveToXml(path As String)
+            Dim doc As New System.Xml.XmlDocument
+            doc.AppendChild(doc.CreateElement("Watermark")).AppendChild(doc.CreateElement("Text")).InnerText = If(Text, "")
+            doc.Save(path)
+        End Sub
     End Class
 
 End Namespace
@@ -325,4 +355,197 @@ Namespace DevExpress.Drawing.Printing
         A4 = 9
         Tabloid = 3
     End Enum
+End Namespace
+
+Namespace DevExpress.XtraPrinting
+    Public Enum BrickAlignment
+        None
+        Near
+        Center
+        Far
+    End Enum
+
+    Public Enum XlsxExportMode
+        SingleFile
+        SingleFilePageByPage
+        DifferentFiles
+    End Enum
+
+    Public Class XlsxExportOptions
+        Public Property ExportMode As XlsxExportMode
+    End Class
+
+    ''' <summary>The texts of a page header or footer.</summary>
+    Public Class PageArea
+        Public ReadOnly Property Content As New List(Of String)
+        Public Property LineAlignment As BrickAlignment
+    End Class
+
+    Public Class PageHeaderFooter
+        Public ReadOnly Property Header As New PageArea
+        Public ReadOnly Property Footer As New PageArea
+    End Class
+
+    ''' <summary>A report's document: its watermark, and the links it holds, whose grid it exports.</summary>
+    Public Class PrintingSystem
+        Inherits PrintingSystemBase
+        Public Property Watermark As New Global.DevExpress.XtraPrinting.Drawing.Watermark
+        Public ReadOnly Property Links As New List(Of PrintableComponentLink)
+        ''' <summary>Writes the grid of the first link to the file.</summary>
+        Public Sub ExportToXlsx(fileName As String, options As XlsxExportOptions)
+            For Each l In Links
+                Dim grid = TryCast(l.Component, Global.DevExpress.XtraGrid.GridControl)
+                If grid IsNot Nothing Then
+                    grid.ExportToXlsx(fileName)
+                    Return
+                End If
+            Next
+        End Sub
+    End Class
+
+    ''' <summary>Prints a component (a grid) as part of a printing system's document.</summary>
+    Public Class PrintableComponentLink
+        Public Sub New(printingSystem As PrintingSystem)
+            Me.PrintingSystem = printingSystem
+        End Sub
+        Public ReadOnly Property PrintingSystem As PrintingSystem
+        Public Property Component As Object
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraPrintingLinks
+    ''' <summary>Joins several links into one document of its printing system.</summary>
+    Public Class CompositeLink
+        Public Sub New(printingSystem As Global.DevExpress.XtraPrinting.PrintingSystem)
+            Me.PrintingSystem = printingSystem
+        End Sub
+        Public ReadOnly Property PrintingSystem As Global.DevExpress.XtraPrinting.PrintingSystem
+        Public ReadOnly Property PageHeaderFooter As New Global.DevExpress.XtraPrinting.PageHeaderFooter
+        Public ReadOnly Property Links As New LinkList(Me)
+        ''' <summary>The document is made from the links when it is exported.</summary>
+        Public Sub CreateDocument()
+        End Sub
+
+        Public Class LinkList
+            Private ReadOnly _owner As CompositeLink
+            Public Sub New(owner As CompositeLink)
+                _owner = owner
+            End Sub
+            Public Function Add(link As Global.DevExpress.XtraPrinting.PrintableComponentLink) As Integer
+                _owner.PrintingSystem.Links.Add(link)
+                Return _owner.PrintingSystem.Links.Count - 1
+            End Function
+        End Class
+    End Class
+End Namespace
+
+
+Namespace DevExpress.XtraPrinting.Control
+    ''' <summary>The preview of a printing system: shows its watermark text over a blank page.</summary>
+    Public Class PrintControl
+        Inherits System.Windows.Forms.Panel
+        Private _system As New Global.DevExpress.XtraPrinting.PrintingSystem
+        Public Property IsMetric As Boolean
+        Public Property TooltipFont As Font
+        Friend Property Manager As Global.DevExpress.XtraPrinting.Preview.PrintBarManager
+
+        Public Property PrintingSystem As Global.DevExpress.XtraPrinting.PrintingSystem
+            Get
+                Return _system
+            End Get
+            Set(value As Global.DevExpress.XtraPrinting.PrintingSystem)
+                _system = value
+                If Manager IsNot Nothing Then
+                    For Each item In Manager.Items.OfType(Of Global.DevExpress.XtraPrinting.Preview.PrintPreviewBarItem)()
+                        If item.Command = PrintingSystemCommand.Watermark Then item.Enabled = value IsNot Nothing
+                    Next
+                End If
+                Invalidate()
+            End Set
+        End Property
+
+        ''' <summary>Runs a bar command on the document: Watermark asks for the watermark's text.</summary>
+        Friend Sub Execute(command As PrintingSystemCommand)
+            If command = PrintingSystemCommand.Watermark AndAlso _system IsNot Nothing Then
+                _system.Watermark.Text = Microsoft.VisualBasic.Interaction.InputBox("Watermark text", "Watermark", _system.Watermark.Text)
+                Invalidate()
+            End If
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If _system IsNot Nothing AndAlso Not String.IsNullOrEmpty(_system.Watermark.Text) Then
+                TextRenderer.DrawText(e.Graphics, _system.Watermark.Text, Font, ClientRectangle, Color.Gray, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            End If
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraPrinting.Preview
+    ''' <summary>The bar manager of a print preview: its bar items run their commands on its PrintControl.</summary>
+    Public Class PrintBarManager
+        Inherits Global.DevExpress.XtraBars.BarManager
+        Private _control As Global.DevExpress.XtraPrinting.Control.PrintControl
+        Public Property PreviewBar As Global.DevExpress.XtraBars.Bar
+        Public Property ImageStream As Object
+        Public Sub New()
+        End Sub
+        Public Sub New(container As System.ComponentModel.IContainer)
+            MyBase.New(container)
+        End Sub
+        Public Property PrintControl As Global.DevExpress.XtraPrinting.Control.PrintControl
+            Get
+                Return _control
+            End Get
+            Set(value As Global.DevExpress.XtraPrinting.Control.PrintControl)
+                _control = value
+                If value IsNot Nothing Then value.Manager = Me
+            End Set
+        End Property
+    End Class
+
+    Public Class PreviewBar
+        Inherits Global.DevExpress.XtraBars.Bar
+    End Class
+
+    Public Class PrintPreviewBarItem
+        Inherits Global.DevExpress.XtraBars.BarButtonItem
+        Public Property Command As PrintingSystemCommand
+        Protected Overrides Sub OnClick(e As Global.DevExpress.XtraBars.ItemClickEventArgs)
+            MyBase.OnClick(e)
+            TryCast(Manager, PrintBarManager)?.PrintControl?.Execute(Command)
+        End Sub
+    End Class
+
+    Public Class PrintPreviewBarCheckItem
+        Inherits Global.DevExpress.XtraBars.BarCheckItem
+        Public Property Command As PrintingSystemCommand
+    End Class
+
+    Public Class PrintPreviewSubItem
+        Inherits Global.DevExpress.XtraBars.BarSubItem
+        Public Property Command As PrintingSystemCommand
+    End Class
+
+    Public Class PrintPreviewStaticItem
+        Inherits Global.DevExpress.XtraBars.BarStaticItem
+        Public Property Type As String
+    End Class
+
+    Public Class ProgressBarEditItem
+        Inherits Global.DevExpress.XtraBars.BarEditItem
+    End Class
+
+    Public Class ZoomBarEditItem
+        Inherits Global.DevExpress.XtraBars.BarEditItem
+    End Class
+
+    Public Class ZoomTrackBarEditItem
+        Inherits Global.DevExpress.XtraBars.BarEditItem
+        Public Property Range As Integer()
+    End Class
+
+    Public Class PrintPreviewRepositoryItemComboBox
+        Inherits Global.DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    End Class
 End Namespace

@@ -153,7 +153,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        Public Overridable Sub EndInit() Implements ISupportInitialize.EndInit
             OnChanged()
         End Sub
 
@@ -162,6 +162,10 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Sub EndUpdate()
             OnChanged()
+        End Sub
+        Public Event MouseHover As EventHandler
+        Friend Sub RaiseMouseHover(sender As Object, e As EventArgs)
+            RaiseEvent MouseHover(sender, e)
         End Sub
     End Class
 
@@ -282,8 +286,16 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event CloseUp As CloseUpEventHandler
         Public Event Popup As EventHandler
 
+        Private ReadOnly _dropButton As New EditorButton(ButtonPredefines.Combo)
+
         Public Sub New()
-            Buttons.Add(New EditorButton(ButtonPredefines.Combo))
+            Buttons.Add(_dropButton)
+        End Sub
+
+        ''' <summary>A designer adds the editor's buttons (its drop button among them) before EndInit: they take the place of the one the constructor adds.</summary>
+        Public Overrides Sub EndInit()
+            If Buttons.Count > 1 Then Buttons.Remove(_dropButton)
+            MyBase.EndInit()
         End Sub
 
         Friend Function RaiseQueryPopUp(sender As Object) As Boolean
@@ -520,8 +532,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Items As New CheckedListBoxItemCollection
         Public Property SeparatorChar As Char = ","c
         Public Property SelectAllItemVisible As Boolean = True
-        Public Property DisplayMember As String = ""
-        Public Property ValueMember As String = ""
+        Private _displayMember As String = ""
+        Private _valueMember As String = ""
         Public Property DropDownRows As Integer = 7
         Public Property IncrementalSearch As Boolean
         Public Property ShowButtons As Boolean = True
@@ -534,18 +546,44 @@ Namespace DevExpress.XtraEditors.Repository
             End Get
             Set(value As Object)
                 _dataSource = value
-                Items.Clear()
-                Dim rows = ListSource.GetList(value)
-                If rows IsNot Nothing Then
-                    For Each r In rows
-                        Dim v = ListSource.GetValue(r, If(ValueMember <> "", ValueMember, DisplayMember))
-                        Dim d = ListSource.GetValue(r, If(DisplayMember <> "", DisplayMember, ValueMember))
-                        Items.Add(New CheckedListBoxItem(v, Convert.ToString(d)))
-                    Next
-                End If
-                OnChanged()
+                FillItems()
             End Set
         End Property
+
+        ''' <summary>The field the items show; the items of a data source are filled again when it changes.</summary>
+        Public Property DisplayMember As String
+            Get
+                Return _displayMember
+            End Get
+            Set(value As String)
+                _displayMember = If(value, "")
+                If _dataSource IsNot Nothing Then FillItems()
+            End Set
+        End Property
+
+        ''' <summary>The field the items' values come from; the items of a data source are filled again when it changes.</summary>
+        Public Property ValueMember As String
+            Get
+                Return _valueMember
+            End Get
+            Set(value As String)
+                _valueMember = If(value, "")
+                If _dataSource IsNot Nothing Then FillItems()
+            End Set
+        End Property
+
+        Private Sub FillItems()
+            Items.Clear()
+            Dim rows = ListSource.GetList(_dataSource)
+            If rows IsNot Nothing Then
+                For Each r In rows
+                    Dim v = ListSource.GetValue(r, If(ValueMember <> "", ValueMember, DisplayMember))
+                    Dim d = ListSource.GetValue(r, If(DisplayMember <> "", DisplayMember, ValueMember))
+                    Items.Add(New CheckedListBoxItem(v, Convert.ToString(d)))
+                Next
+            End If
+            OnChanged()
+        End Sub
 
         Public Function GetCheckedItems() As Object
             Return String.Join(SeparatorChar & " ", Items.Where(Function(i) i.Checked).Select(Function(i) Convert.ToString(i.Value)))
@@ -586,6 +624,7 @@ Namespace DevExpress.XtraEditors.Repository
 
         Friend Sub RaiseCheckedChanged(sender As Object)
             RaiseEvent CheckedChanged(sender, EventArgs.Empty)
+            RaiseEvent CheckStateChanged(sender, EventArgs.Empty)
         End Sub
 
         Public Overrides Function GetDisplayText(value As Object) As String
@@ -595,6 +634,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function CreateEditor() As BaseEdit
             Return New CheckEdit()
         End Function
+        ' the editor's check state changed (raised with CheckedChanged)
+        Public Event CheckStateChanged As EventHandler
     End Class
 
     Public Class RepositoryItemPictureEdit
@@ -681,6 +722,15 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
         Public ReadOnly Property Items As New RepositoryItemCollection
     End Class
+    ''' <summary>The settings of a zoom track bar on a bar.</summary>
+    Public Class RepositoryItemZoomTrackBar
+        Inherits RepositoryItem
+        Public Property Maximum As Integer = 100
+        Public Property Middle As Integer = 50
+        Public Property Alignment As DevExpress.Utils.VertAlignment
+        Public Property ScrollThumbStyle As ScrollThumbStyle
+    End Class
+
 End Namespace
 
 Namespace DevExpress.Data

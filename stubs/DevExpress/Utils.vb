@@ -68,6 +68,7 @@ Namespace DevExpress.Utils
         RightTop
         RightCenter
         RightBottom
+        Fixed
     End Enum
 
     Public Enum OptionsLayoutBase
@@ -821,4 +822,46 @@ Namespace DevExpress.Utils
             Next
         End Sub
     End Class
+End Namespace
+
+Namespace DevExpress.Utils.Behaviors
+    ''' <summary>Holds the behaviors attached to a form's controls; none is attached here.</summary>
+    Public Class BehaviorManager
+        Inherits System.ComponentModel.Component
+        Implements System.ComponentModel.ISupportInitialize
+        Public Sub New()
+        End Sub
+        Public Sub New(container As System.ComponentModel.IContainer)
+            container?.Add(Me)
+        End Sub
+        Private Sub InitBegin() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Private Sub InitEnd() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.Data.Linq
+    ''' <summary>A server-mode data source over a query; here it hands its query on as a plain list source.</summary>
+    Public Class LinqServerModeSource
+        Inherits System.ComponentModel.Component
+        Implements System.ComponentModel.ISupportInitialize
+        Public Property QueryableSource As Object
+        Public Property KeyExpression As String
+        Public Property ElementType As Type
+        Private Sub InitBegin() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Private Sub InitEnd() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.Utils
+    Public Enum GroupStyle
+        [Default]
+        Title
+        Card
+        Light
+        Inherited
+    End Enum
 End Namespace
