@@ -12,9 +12,12 @@ CREATE TABLE zensatro.tblclriskreasonmast (
   criskreasoncode varchar(10) PRIMARY KEY,
   criskreasondesc varchar(100) NOT NULL);
 
+-- The courier master's couriers; the L&D courier master (db/117) keeps its couriers per firm in the same table.
 CREATE TABLE zensatro.tblcourier (
-  ccouriercode varchar(10) PRIMARY KEY,
-  ccouriername varchar(30) NOT NULL);
+  ccouriercode varchar(10) NOT NULL,
+  ccouriername varchar(30) NOT NULL,
+  cfirmnumber varchar(10), ccourieraddress1 varchar(100), ccourieraddress2 varchar(100), ccourieraddress3 varchar(100),
+  ccouriercity varchar(15), ncourierpincode numeric(6), ccourierstate varchar(20), ccouriercountry varchar(20));
 
 CREATE TABLE zensatro.tblclportfoliomast (
   cportfoliocode varchar(10) PRIMARY KEY,
@@ -260,11 +263,13 @@ BEGIN
   END IF;
 END $$;
 
--- Introducer Master.
-CREATE TABLE zensatro.tblintroducer (
-  cintroducercode varchar(10) PRIMARY KEY, cintroducername varchar(100), caddress1 varchar(100), caddress2 varchar(100),
-  caddress3 varchar(100), ccountry varchar(50), cstate varchar(50), ccity varchar(50), cpin varchar(10), cmobilenumber varchar(20),
-  cofficenumber varchar(20), cfaxnumber varchar(20), cpannumber varchar(10), cemailaddress varchar(100), ncommission numeric(7, 2));
+-- Introducer Master: its columns beside those of the L&D introducers per firm (db/117's table).
+CREATE TABLE IF NOT EXISTS zensatro.tblintroducer (cintroducercode varchar(10), cintroducername varchar(30));
+ALTER TABLE zensatro.tblintroducer ADD COLUMN IF NOT EXISTS caddress1 varchar(100), ADD COLUMN IF NOT EXISTS caddress2 varchar(100),
+  ADD COLUMN IF NOT EXISTS caddress3 varchar(100), ADD COLUMN IF NOT EXISTS ccountry varchar(50), ADD COLUMN IF NOT EXISTS cstate varchar(50),
+  ADD COLUMN IF NOT EXISTS ccity varchar(50), ADD COLUMN IF NOT EXISTS cpin varchar(10), ADD COLUMN IF NOT EXISTS cmobilenumber varchar(20),
+  ADD COLUMN IF NOT EXISTS cofficenumber varchar(20), ADD COLUMN IF NOT EXISTS cfaxnumber varchar(20), ADD COLUMN IF NOT EXISTS cpannumber varchar(10),
+  ADD COLUMN IF NOT EXISTS cemailaddress varchar(100), ADD COLUMN IF NOT EXISTS ncommission numeric(7, 2);
 CREATE PROCEDURE zensatro.sp_introducer(OUT oresult varchar, IN icuact varchar, IN icintroducercode varchar, IN icintroducername varchar,
   IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iccountry varchar, IN icstate varchar, IN iccity varchar,
   IN icpin varchar, IN icmobilenumber varchar, IN icofficenumber varchar, IN icfaxnumber varchar, IN icpannumber varchar,

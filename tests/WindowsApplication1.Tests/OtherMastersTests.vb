@@ -287,12 +287,14 @@ Public Class OtherMastersTests
             Type(screen, "ctxtDocumentCode", "PAN")
             Type(screen, "ctxtDocumentDescription", "PAN card")
             Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Click(screen, "Save"))
-            Assert.Equal("PAN card", CStr(Rows("select cdocumentdesc from tblcmdocument where cproofid = 'POI' and cdocumentcode = 'PAN'").Rows(0)(0)))
+            Dim stored = Rows("select ndocumentid, cdocumentdesc from tblcmdocument where cproofid = 'POI' and cdocumentcode = 'PAN'")
+            Assert.Equal("PAN card", CStr(stored.Rows(0)(1)))
 
-            Click(screen, "Browse", pick:="1")
+            Dim found = Click(screen, "Browse", pick:=CStr(stored.Rows(0)(0)))
+            Assert.Equal({"Browse :Document Master Details"}, found)
             Assert.Equal("PAN", CStr(Member(screen, "ctxtDocumentCode").Text))
             Click(screen, "Delete")
-            Assert.Equal(0, Rows("select 1 from tblcmdocument").Rows.Count)
+            Assert.Equal(0, Rows("select 1 from tblcmdocument where cdocumentcode = 'PAN'").Rows.Count)
         Finally
             Leave(opened)
         End Try
