@@ -492,3 +492,277 @@ Partial Public Class frmLdTeamleader
     Private Const CvCtxtCountry As String = "CvCtxtCountry"
     Private Const CvCtxtState As String = "CvCtxtState"
 End Class
+
+' The book type setup's constants, its builders' connection and flag, and its save (its look-ups and records come
+' from the hidden string table, so the save is never reached here).
+Partial Public Class FrmLdBookTypeSetup
+    Private Const ZERO_VAL As Integer = 0
+    Private Const ONE_VAL As Integer = 1
+    Private Const CALL_FAILED As Boolean = False
+    Private Const CALL_SUCCESS As Boolean = True
+    Private Const DsnSecurity As String = "0"
+    Private Const DsnName As String = "ZENSATRO"
+    Private Const LEGEND As String = ""
+    Private Const LEFTDECRYPT As String = ";"
+    Private Const SpaceString As String = "CUSERACTION=I"
+    Private Const InsertQuery As String = "I"
+    Private Const Active As String = "Y"
+    Private Const DNMsgFirmNo As String = "Select at least one firm."
+    Private Const CALL_COMMON_TWO_COND_FORMAT_TXT As String = "EXCHANGE='{0}' AND BOOKTYPE='{1}'"
+    Private Const CALL_COMMON_COL_WIDTH As String = "EXCHANGE~BOOK TYPE"
+    Private Const lcTableLDBookType As String = "SP_LDBOOKTYPESETUP"
+    Private Const lcFieldUserCode As String = "CUSERACTION="
+    Private Const lcFieldFirmNo As String = "CFIRMNUMBER="
+    Private Const lcFieldExchange As String = "CEXCHANGE="
+    Private Const lcFieldDemateBookType As String = "CFIRM="
+    Private Const lcFieldBookType As String = "CBOOKTYPE="
+    Private Const lcFieldDematBookTypeName As String = "CDEMATBOOKTYPENAME="
+    Private Const lcFieldDematBook As String = "CDEMATBOOKTYPE"
+    Private Const lcFieldCdslBook As String = "CCDSLBOOKTYPE"
+    Private Const lcFieldCdslBookTypeName As String = "CCDSLBOOKTYPENAME="
+    Private Const lcFieldActive As String = "CACTIVE="
+    Private Const lcFieldDateofAdd As String = "DDATEOFADD="
+    Private Const lcFieldTimeOfAdd As String = "CTIMEOFADD="
+    Private Const lcFieldName As String = "NAME"
+    Private ReadOnly Property DateOfAdd As String
+        Get
+            Return Now.ToString("dd/MM/yyyy")
+        End Get
+    End Property
+    Private ReadOnly Property Timeofadd As String
+        Get
+            Return Now.ToString("HHmmss")
+        End Get
+    End Property
+    Private ReadOnly Property gobjFirm As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property MainConn As Oracle.ManagedDataAccess.Client.OracleConnection
+        Get
+            Return gcConn
+        End Get
+    End Property
+    Private ReadOnly Property HelpManual As String
+        Get
+            Return gchelpfilename
+        End Get
+    End Property
+    Private ReadOnly Property gaConnections As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ReadOnly gimplsqlFreefrm As New ProcedureSave
+    Private Function GetSQLDataTable(ByVal pcSql As String, ByVal pcKsinSql As String) As DataTable
+        Return GetDataTable(pcSql, pcKsinSql)
+    End Function
+    Private Function ConvertEmptyToNothing(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Private Sub SetGridViewProperties(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        SetGridViewDefaults(grv)
+    End Sub
+    Private Sub ApplyFormSettings(Of CtrlInf_o)(ByVal pForm As Object)
+        ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+    End Sub
+    ' The "NAME=value" fields handed to the procedure that the first argument names (CRFn_Execute_SQL_Queries).
+    Private NotInheritable Class ProcedureSave
+        Public Function ExecuteSQL_With_AlertParm(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcMode As String,
+                                                  ByVal pcSchema As String, ByVal pcConnection As String, ByVal pnCalledFrom As Long) As String
+            Return CRFn_Execute_SQL_Queries(pcProcName, paFields, pcSchema, pcConnection, False, pnCalledFrom)
+        End Function
+    End Class
+End Class
+
+Namespace My
+    Partial Friend Module MyProject
+        Partial Friend NotInheritable Class MyForms
+            ''' <summary>The L&amp;D screens' name for the main menu window.</summary>
+            Public ReadOnly Property FrmLdMain As frmMenu
+                Get
+                    Return frmMenu
+                End Get
+            End Property
+        End Class
+    End Module
+End Namespace
+
+Public Module LdStringExtensions
+    ' A stored code as the look-up's key (the look-ups' ValueMember holds the code itself).
+    <System.Runtime.CompilerServices.Extension>
+    Public Function ToEnum(ByVal value As String) As Object
+        Return value
+    End Function
+End Module
+
+Namespace Global.A
+    ' The type of the exchange screen's objMasterdetails field, which nothing reads.
+    Friend NotInheritable Class cc7d6dbea71a291482d379e528044d237
+    End Class
+End Namespace
+
+' The exchange master's look-ups: the operation types of LdExchangeCreation_Helper and the exchanges' codes.
+Friend Class clsFormInstrumentCSV
+    Inherits LdExchangeCreation_Helper
+    Public Sub FillLookUpOperationType(ByVal poLookUp As DevExpress.XtraEditors.LookUpEdit)
+        AddOperationtype(poLookUp)
+    End Sub
+    Public Sub FillLookUpCCCMCode(ByVal poLookUp As DevExpress.XtraEditors.LookUpEdit)
+        With poLookUp.Properties
+            .DataSource = GetDataTable("select code from exchange order by code", "0")
+            .ValueMember = "code"
+            .DisplayMember = "code"
+        End With
+    End Sub
+End Class
+
+' The exchange master's pieces call its check, save and start under the names of its .2 piece (CheckMaster,
+' DoCheck_Dump, SetFormLeft_Edit, GetRecordLayout); its read queries come from the hidden string table.
+Partial Public Class FrmLdExchangeCreation
+    Private ReadOnly moLdcommFunc As New TORVEDOR.clsconnection
+    Private ReadOnly Property gcEnumInstr As TORVEDOR.clsconnection
+        Get
+            Return moLdcommFunc
+        End Get
+    End Property
+    Private Const gCCompName As String = "0"
+    Private Const gcModule As String = "0"
+    Private Const gcFillDisp As String = "CODE"
+    Private Const gCrInst As String = ""
+    Private Const gcRLPFra As String = " "
+    Private Const gcFiller As String = "~"
+    Private Const L_GetVersion_Str As String = "00"
+    Private Const mCtblLDHoliday As String = "ldbo.tblexchangecreation"
+    Private moFormInstrumentCSV As clsFormInstrumentCSV
+    Private ReadOnly Property frmMasterScreen As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
+    Private ReadOnly Property gcMstrConnection As String
+        Get
+            Return gstrCCMGlobalSchemaName
+        End Get
+    End Property
+    Private ReadOnly Property gcOperator As String
+        Get
+            Return gcDataString(0)
+        End Get
+    End Property
+    Private ReadOnly Property gcUserInfo As String()
+        Get
+            Return New String() {gcUserId}
+        End Get
+    End Property
+
+    ' The builders the .3 piece reads as mcLdMasterdetails are the ones the form makes as objldclsLdmasterdetails.
+    Private Sub InitializeFormSettings()
+        mcLdMasterdetails = objldclsLdmasterdetails
+        SetFormLeft_Edit()
+    End Sub
+    Private Sub CommonFormLoad()
+        GetRecordLayout()
+    End Sub
+    Private Function FrmCheck() As Boolean
+        Return CheckMaster()
+    End Function
+    Private Function FrmSave(ByRef pcMsg As String) As Boolean
+        Return DoCheck_Dump(pcMsg)
+    End Function
+    Private Function getLDExchangecreation(ByVal poConnection As TORVEDOR.clsconnection, ByVal pnMode As Integer, ByVal pcCode As String, ByVal pcKsinSql As String) As String
+        Return mcLdMasterdetails.getLDExchangecreation(poConnection, pnMode, pcCode, pcKsinSql)
+    End Function
+    Private Function L_CIMStr(Of T)(ByVal value As Object) As String
+        Return Convert.ToString(CheckForNull(Of T)(value))
+    End Function
+    Private Function L_FxGetDataTable(ByVal pcSql As String, ByVal pcKsinSql As String) As DataTable
+        Return GetDataTable(pcSql, pcKsinSql)
+    End Function
+    Private Function L_GetFirmCode() As String
+        Return GetFirmNumber(",").PadRight(4)
+    End Function
+    Private Sub L_ClearCheckedComboBoxEdit(ByVal poGridView As DevExpress.XtraGrid.Views.Grid.GridView)
+        poGridView.GridControl.DataSource = Nothing
+    End Sub
+    Private Sub L_subShowErrorMessage(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Function L_ShowMessageBox(ByVal pcMsg As String, ByVal pcCaption As String, ByVal poButtons As MessageBoxButtons, ByVal poIcon As MessageBoxIcon, ByVal pFrm As DevExpress.XtraEditors.XtraForm) As DialogResult
+        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+    ' The save: the procedure that CMTP.Add names with the "NAME=value" fields, as the narration master's save.
+    Private Function L_funcSpSaveAMTBASE(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcSchema As String, ByVal pcConnection As String,
+                                         ByVal pcUser As String, ByVal pnCalledFrom As Long) As String
+        Return CRFn_Execute_SQL_Queries(pcProcName, paFields, pcSchema, pcConnection, False, pnCalledFrom)
+    End Function
+
+    Private NotInheritable Class CMTP
+        Public Const Add As String = "SP_LDEXCHANGECREATION"
+    End Class
+    Private NotInheritable Class Fill
+        Public Const Code As Integer = 1
+    End Class
+    Private NotInheritable Class OperationRole
+        Public Shared Sub SetOperationRole(Of CtrlInf_o)(ByVal pForm As Object)
+            ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+        End Sub
+    End Class
+    ' The record's columns.
+    Private NotInheritable Class CmCFI
+        Public Const Code As String = "CODE"
+        Public Const Firm_No As String = "CUSERACTION=I"
+        Public Const FirmID As String = "CFIRMNUMBER="
+        Public Const FirmCode As String = "CFIRMCODE="
+    End Class
+    Private NotInheritable Class CmCMN
+        Public Const Name As String = "CEXCHANGENAME"
+    End Class
+    Private NotInheritable Class CLDHoliday
+        Public Const ExchangeCode As String = "CODE"
+    End Class
+    Private NotInheritable Class ExchangeCreation
+        Public Const FirmNo As String = "FIRMNUMBER"
+        Public Const OperationType As String = "COPERATIONTYPE"
+        Public Const DownLoadCode As String = "CDOWNLOADCODE"
+        Public Const WapOption As String = "CWAPOPTION"
+        Public Const SegmentPermitted As String = "CSEGMENTPERMITTED"
+        Public Const OrderPreference As String = "NORDERPREFERENCE"
+        Public Const MarginPreference As String = "NMARGINPREFERENCE"
+        Public Const FTExchangeCode As String = "CFTEXCHANGECODE"
+        Public Const FTAPIExchangeCode As String = "CFTAPIEXCHANGECODE"
+        Public Const CCCMCode As String = "CCCCMCODE"
+        Public Const MembershipCode As String = "CMEMBERSHIPCODE"
+        Public Const ClearingCode As String = "CCLEARINGCODE"
+    End Class
+    ' The save's fields, each "NAME=" before its value.
+    Private NotInheritable Class ExchangeCreationParam
+        Public Const Code As String = "CODE="
+        Public Const Name As String = "CEXCHANGENAME="
+        Public Const OperationType As String = "COPERATIONTYPE="
+        Public Const DownLoadCode As String = "CDOWNLOADCODE="
+        Public Const WapOption As String = "CWAPOPTION="
+        Public Const SegmentPermitted As String = "CSEGMENTPERMITTED="
+        Public Const OrderPreference As String = "NORDERPREFERENCE="
+        Public Const MarginPreference As String = "NMARGINPREFERENCE="
+        Public Const FTExchangeCode As String = "CFTEXCHANGECODE="
+        Public Const Category_FirmNo As String = "CCATEGORY="
+        Public Const FTAPIExchangeCode As String = "CFTAPIEXCHANGECODE="
+        Public Const CCCMCode As String = "CCCCMCODE="
+        Public Const MembershipCode As String = "CMEMBERSHIPCODE="
+        Public Const ClearingCode As String = "CCLEARINGCODE="
+    End Class
+    ' The tooltips of the mandatory fields.
+    Private NotInheritable Class Description
+        Public Const CheckOneItem As String = "Select at least one firm."
+        Public Const CheckCode As String = "Enter the exchange code."
+        Public Const CheckCode1 As String = "The value cannot start with a space."
+        Public Const CheckName As String = "Enter the exchange name."
+        Public Const CheckText As String = "Select the operation type."
+        Public Const CheckCCCMCode As String = "Select the CCCM code."
+        Public Const CheckMandatoryText As String = "Enter the download code."
+        Public Const CheckWapOption As String = "Enter the WAP option."
+        Public Const CheckOrderPreference As String = "Enter the order preference."
+    End Class
+End Class

@@ -26,20 +26,6 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub mnuexchangecreation_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuexchangecreation.ItemClick
-        Call MainformDisplay()
-        FrmLdExchangeCreation.MdiParent = Me
-        FrmLdExchangeCreation.Show()
-        mnuexchangecreation.Enabled = False
-    End Sub
-
-    Private Sub mnubooktypesetup_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubooktypesetup.ItemClick
-        Call MainformDisplay()
-        FrmLdBookTypeSetup.MdiParent = Me
-        FrmLdBookTypeSetup.Show()
-        mnubooktypesetup.Enabled = False
-    End Sub
-
     Private Sub mnuIMPKRA_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIMPKRA.ItemClick
         Dim lcmenuname As String = "ImportKraResponce"
         Dim lcformName As String = ""

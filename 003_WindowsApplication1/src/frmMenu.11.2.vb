@@ -339,4 +339,19 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+
+    Private Sub mnuexchangecreation_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuexchangecreation.ItemClick
+        Call MainformDisplay()
+        FrmLdExchangeCreation.MdiParent = Me
+        FrmLdExchangeCreation.Show()
+        mnuexchangecreation.Enabled = False
+    End Sub
+
+    Private Sub mnubooktypesetup_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubooktypesetup.ItemClick
+        Call MainformDisplay()
+        FrmLdBookTypeSetup.MdiParent = Me
+        FrmLdBookTypeSetup.Show()
+        mnubooktypesetup.Enabled = False
+    End Sub
+
 End Class

@@ -37,6 +37,8 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuldproduct", "frmLdProductmaster")>
     <InlineData("mnuldteamleader", "frmLdTeamleader")>
     <InlineData("mnuldbankmaster", "frmLDBankMaster")>
+    <InlineData("mnuexchangecreation", "FrmLdExchangeCreation")>
+    <InlineData("mnubooktypesetup", "FrmLdBookTypeSetup")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
