@@ -94,6 +94,64 @@ Module AdminUtilitiesMembers
     Public Sub DBException(ByVal ex As Exception, ByVal frm As Form)
         CatchOperations(ex, frm)
     End Sub
+
+    ' frmDisplaySetting's names: the builders' connection and encryption flag, the login, the company condition,
+    ' the three programs whose menus it shows (the names its result tables take), the user's right to each, the
+    ' folder its files are written to and the terminal it saves from.
+    Public strSerURLCCM As String = "0"
+    Public Const GlobalBackOffice As String = "BackOffice"
+    Public Const GlobalCDSL As String = "CDSL"
+    Public Const GlobalNSDL As String = "NSDL"
+    Public strBackOfficeRight As String = "Y"
+    Public strCdslRight As String = "Y"
+    Public strNsdlRight As String = "Y"
+    Public ReadOnly Property intUcode As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Public ReadOnly Property ClsUserId As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Public ReadOnly Property Usrpwd As String
+        Get
+            Return gcUserPass
+        End Get
+    End Property
+    Public ReadOnly Property Returncon As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Public ReadOnly Property arrDbInfo As String()
+        Get
+            Return gParamValues
+        End Get
+    End Property
+    Public ReadOnly Property strAppPath As String
+        Get
+            Return gcLocalOutPutFolder
+        End Get
+    End Property
+    Public ReadOnly Property strTerminalId As String
+        Get
+            Return gcComputerName
+        End Get
+    End Property
+    Public Sub ErrorMsg(ByVal ex As Exception, ByVal frm As Form)
+        CatchOperations(ex, frm)
+    End Sub
+    ' Its lookup fill: the query's rows become the lookup's list, shown by their "name" column; gives the error text.
+    Public Function FillLookUp(ByVal poLookUp As DevExpress.XtraEditors.LookUpEdit, ByVal pcSql As String, ByVal pcUser As String,
+                               ByVal pcPassword As String, ByVal pcDataString As String, ByVal poTag As Object, ByVal pcFlag As String) As String
+        Dim lcError As String = ""
+        poLookUp.Properties.DataSource = LD_DataTable(pcSql, pcUser, pcPassword, pcDataString, lcError)
+        poLookUp.Properties.DisplayMember = "name"
+        poLookUp.Properties.ValueMember = "name"
+        Return lcError
+    End Function
 End Module
 
 Partial Module ModDataCall
@@ -102,3 +160,41 @@ Partial Module ModDataCall
         LDCC = 1
     End Enum
 End Module
+
+' frmDisplaySetting's data calls: a table, a set of tables (one per query) and a procedure of "NAME=value"
+' fields, through this program's LD_DataTable and LD_ExecProcedure.
+Public Class clsGenrateDataset
+    Public Shared Function genrateDataTable(ByVal pcSql As String, ByVal pcUser As String, ByVal pcPassword As String,
+                                            ByVal pcDataString As String, ByRef pcError As String, ByVal pcFlag As String) As DataTable
+        Return LD_DataTable(pcSql, pcUser, pcPassword, pcDataString, pcError)
+    End Function
+    Public Shared Function genrateDatasetNew(ByVal paSql As ArrayList, ByRef pcError As String) As DataSet
+        Dim loSet As New DataSet
+        For Each lcSql As String In paSql
+            Dim loTable = LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), pcError)
+            loSet.Tables.Add(If(loTable Is Nothing, New DataTable, loTable.Copy()))
+        Next
+        Return loSet
+    End Function
+    Public Shared Function ExecuteProcedure(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcUser As String,
+                                            ByVal pcPassword As String, ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String
+        Return CRFn_Execute_SQL_Queries(pcProcName, paFields, gstrCCMGlobalSchemaName, "", False, pnCalledFrom)
+    End Function
+End Class
+
+' frmDisplaySetting's reading of its results: each table takes the name of its program.
+Public Class SecurityAndValidationCommon
+    Public Shared Sub GetParseCall(ByVal poSet As DataSet, ByVal frm As Form, ByVal pbShow As Boolean, ByVal poTag As Object,
+                                   ByVal paNames() As String, ByVal pbClear As Boolean, ByVal pbRefresh As Boolean)
+        For i = 0 To Math.Min(poSet.Tables.Count, paNames.Length) - 1
+            poSet.Tables(i).TableName = paNames(i)
+        Next
+    End Sub
+End Class
+
+Partial Public Class frmDisplaySetting
+    ' Sends a written file to the parameter's FTP host, as Ftptransfer does; False stops the save.
+    Private Function TransferFile(ByVal pcFolder As String, ByVal pcFileName As String) As Boolean
+        Return Ftptransfer(pcFolder, pcFileName)
+    End Function
+End Class

@@ -276,4 +276,16 @@ Partial Public Class frmMenu
         frmMenuSec.Show()
         mnusetmenulevel.Enabled = False
     End Sub
+
+    Private Sub DisplayInfo_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles DisplayInfo.ItemClick
+        Dim prole As String = "Displaysetting"
+        Dim pchoice As String = ""
+        If Checkrole(prole, pchoice) = False Then
+            Exit Sub
+        End If
+        frmDisplaySetting.MdiParent = Me
+        frmDisplaySetting.Show()
+        MainformDisplay()
+        DisplayInfo.Enabled = False
+    End Sub
 End Class

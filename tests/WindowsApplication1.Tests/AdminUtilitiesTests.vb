@@ -321,4 +321,19 @@ Public Class AdminUtilitiesTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DisplaySettingOpensAndClosesWhenConfirmed()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmDisplaySetting)(menu, "DisplayInfo")
+            Assert.Equal({"Are you sure you want to close?"}, AnsweringYes(Sub() Toolbar(screen, "btnClose")))
+            Assert.False(screen.Visible)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
 End Class
