@@ -19,13 +19,6 @@ Partial Public Class frmMenu
         mnunsdlcharges.Enabled = False
     End Sub
 
-    Private Sub mnuOptWriterBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOptWriterBrok.ItemClick
-        MainformDisplay()
-        frmDisplayOptionBrok.MdiParent = Me
-        frmDisplayOptionBrok.Show()
-        mnuOptWriterBrok.Enabled = False
-    End Sub
-
     Private Sub mnucytevoaudit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucytevoaudit.ItemClick
         frmAuditBrokerage.MdiParent = Me
         frmAuditBrokerage.Show()
@@ -62,30 +55,6 @@ Partial Public Class frmMenu
         mnuAddressMast.Enabled = False
     End Sub
 
-    Private Sub mnurptduplicatemobile_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptduplicatemobile.ItemClick
-        ' A new frmcomrpt is created on each click and the item is not disabled, so several copies
-        ' of this report can be open at once.
-        Dim lcCCMRpt As New frmcomrpt()
-        lcCCMRpt.MdiParent = Me
-        lcCCMRpt.pnMenuIndex = 24
-        lcCCMRpt.Show()
-    End Sub
-
-    Private Sub mnurptduplicateemail_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptduplicateemail.ItemClick
-        ' Same as the duplicate-mobile report: a fresh instance per click, with index 25.
-        Dim lcCCMRpt As New frmcomrpt()
-        lcCCMRpt.MdiParent = Me
-        lcCCMRpt.pnMenuIndex = 25
-        lcCCMRpt.Show()
-    End Sub
-
-    Private Sub mnuRptInventory_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptInventory.ItemClick
-        Dim lcCCMRpt As New frmRptAll()
-        lcCCMRpt.MdiParent = Me
-        lcCCMRpt.pnMenuIndex = 26
-        lcCCMRpt.Show()
-    End Sub
-
     Private Sub mnuSetupAccounts_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSetupAccounts.ItemClick
         MainformDisplay()
         frmSetupAccounts.MdiParent = Me
@@ -101,27 +70,6 @@ Partial Public Class frmMenu
         mnumodificationLet.Enabled = False
         mnuRptRENRIZALet.Enabled = False
         frmComRptLet.Show()
-    End Sub
-
-    Private Sub mnuExtraChargeMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuExtraChargeMast.ItemClick
-        MainformDisplay()
-        ' This flag is module level and shared with other callers. It is cleared so the menu path
-        ' does not inherit a value left set elsewhere.
-        mbCalledFrombrokslabverify = False
-        frmLanbeDexExtracharge.MdiParent = Me
-        frmLanbeDexExtracharge.Show()
-        mnuExtraChargeMast.Enabled = False
-    End Sub
-
-    Private Sub mnuTerminalBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTerminalBrok.ItemClick
-        MainformDisplay()
-        ' Both shared flags are cleared for the same reason before the plain menu path opens the
-        ' form.
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayTerminalBrok.MdiParent = Me
-        frmDisplayTerminalBrok.Show()
-        mnuTerminalBrok.Enabled = False
     End Sub
 
     Private Sub mnukraexportincdslformat_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnukraexportincdslformat.ItemClick

@@ -12,71 +12,6 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuutireport3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport3.ItemClick
-        ' A new report form is created per click, so several report windows can be open together.
-        ' pnMenuIndex selects the report and is set before Show.
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 6
-        frm.Show()
-    End Sub
-
-    Private Sub mnuutireport4_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport4.ItemClick
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 20
-        frm.Show()
-    End Sub
-
-    Private Sub mnuutirpt12_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt12.ItemClick
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 7
-        frm.Show()
-    End Sub
-
-    Private Sub mnuutireport6_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport6.ItemClick
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 8
-        frm.Show()
-    End Sub
-
-    Private Sub mnuutirpt11_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt11.ItemClick
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 9
-        frm.Show()
-    End Sub
-
-    Private Sub mnuutirpt10_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt10.ItemClick
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 10
-        frm.Show()
-    End Sub
-
-    Private Sub mnuutirpt9_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt9.ItemClick
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 15
-        frm.Show()
-    End Sub
-
-    Private Sub mnuutirpt8_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutirpt8.ItemClick
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 16
-        frm.Show()
-    End Sub
-
-    Private Sub mnuutireport13_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport13.ItemClick
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 18
-        frm.Show()
-    End Sub
-
     Private Sub mnuEditClCode_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEditClCode.ItemClick
         Dim lsrolle As String = "EDITCLIENTCODE"
         Dim lsmenu As String = "Edit Client Code"
@@ -132,45 +67,11 @@ Partial Public Class frmMenu
         mnuInOutMaster.Enabled = False
     End Sub
 
-    Private Sub mnuDelBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDelBrok.ItemClick
-        MainformDisplay()
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayDelbrok.MdiParent = Me
-        frmDisplayDelbrok.Show()
-        mnuDelBrok.Enabled = False
-    End Sub
-
-    Private Sub mnuJobBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJobBrok.ItemClick
-        MainformDisplay()
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayJobBrok.MdiParent = Me
-        frmDisplayJobBrok.Show()
-        mnuJobBrok.Enabled = False
-    End Sub
-
-    Private Sub mnuTurnoverBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTurnoverBrok.ItemClick
-        MainformDisplay()
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayTurnover.MdiParent = Me
-        frmDisplayTurnover.Show()
-        mnuTurnoverBrok.Enabled = False
-    End Sub
-
     Private Sub mnulddefaultfamilysetting_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddefaultfamilysetting.ItemClick
         MainformDisplay()
         frmLdFamilysetting.MdiParent = Me
         frmLdFamilysetting.Show()
         mnulddefaultfamilysetting.Enabled = False
-    End Sub
-
-    Private Sub mnuclscripbrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclscripbrok.ItemClick
-        MainformDisplay()
-        frmDisplayClScripBrok.MdiParent = Me
-        frmDisplayClScripBrok.Show()
-        mnuclscripbrok.Enabled = False
     End Sub
 
     Private Sub mnuldBankModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBankModification.ItemClick

@@ -121,7 +121,7 @@ Namespace DevExpress.XtraEditors.Controls
             If Not String.IsNullOrEmpty(Caption) Then Return Caption
             Select Case Kind
                 Case ButtonPredefines.Ellipsis : Return "..."
-                Case ButtonPredefines.Combo, ButtonPredefines.Down, ButtonPredefines.DropDown : Return "v"
+                Case ButtonPredefines.Combo, ButtonPredefines.Down, ButtonPredefines.DropDown, ButtonPredefines.[Default] : Return "v"
                 Case ButtonPredefines.Close, ButtonPredefines.Delete, ButtonPredefines.Clear : Return "x"
                 Case ButtonPredefines.Plus, ButtonPredefines.SpinUp, ButtonPredefines.Up : Return "+"
                 Case ButtonPredefines.Minus, ButtonPredefines.SpinDown : Return "-"
@@ -285,6 +285,11 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class ComboBoxItemCollection
         Inherits System.Collections.ObjectModel.Collection(Of Object)
         Public Event CollectionChanged As EventHandler
+        ''' <summary>Adds an item and gives its index.</summary>
+        Public Shadows Function Add(item As Object) As Integer
+            MyBase.Add(item)
+            Return Count - 1
+        End Function
         Public Sub AddRange(values As Object())
             BeginUpdate()
             For Each v In values

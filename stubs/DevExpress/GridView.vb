@@ -117,6 +117,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler Dgv.MouseDown, Sub(s, e) RaiseMouseDown(e)
             AddHandler Dgv.MouseUp, Sub(s, e) RaiseMouseUp(e)
             AddHandler Dgv.MouseMove, Sub(s, e) RaiseMouseMove(e)
+            AddHandler Dgv.MouseLeave, Sub(s, e) RaiseMouseLeave(e)
             AddHandler Dgv.GotFocus, Sub(s, e) RaiseGotFocus(e)
             AddHandler Dgv.LostFocus, Sub(s, e) RaiseLostFocus(e)
             AddHandler Dgv.CellMouseClick, Sub(s, e) OnCellMouseClick(e)
@@ -389,7 +390,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         ''' <summary>The value of a cell; columns without a data field keep the values set on them.</summary>
-        Public Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
+        Private Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
             Dim r = GetRow(rowHandle)
             If r Is Nothing Then Return Nothing
             Dim field = FieldOf(column)
@@ -400,6 +401,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim values As Dictionary(Of String, Object) = Nothing
             If _unbound.TryGetValue(RowKey(r), values) AndAlso values.ContainsKey(field) Then Return values(field)
             Return Nothing
+        End Function
+
+        Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
+            Return GetRowCellValue(rowHandle, CObj(fieldName))
         End Function
 
         Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
@@ -894,7 +899,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ColumnPanelRowHeight As Integer = -1
         Public Property CustomizationFormBounds As Rectangle
         Public ReadOnly Property GroupSummary As New GridColumnSummaryItemCollection
-        Public ReadOnly Property FormatConditions As New List(Of Object)
+        Public ReadOnly Property FormatConditions As New Global.DevExpress.XtraGrid.StyleFormatConditionCollection
         Public ReadOnly Property FormatRules As New List(Of Object)
         Public Event RowCellClick As RowCellClickEventHandler
         Public Event RowClick As RowClickEventHandler
@@ -1111,8 +1116,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
             SaveLayoutToStream(stream)
         End Sub
 
+        ''' <summary>Restores the layout the stream holds; a stream that holds no layout (no XML) leaves the columns as they are.</summary>
         Public Sub RestoreLayoutFromStream(stream As IO.Stream)
             If stream Is Nothing Then Return
+            Dim first = stream.ReadByte()
+            While first = 32 OrElse first = 9 OrElse first = 10 OrElse first = 13 OrElse first = &HEF OrElse first = &HBB OrElse first = &HBF
+                first = stream.ReadByte()
+            End While
+            If first <> AscW("<"c) Then Return
+            stream.Seek(-1, IO.SeekOrigin.Current)
             Dim t As New DataTable()
             t.ReadXml(stream)
             ApplyLayout(t)
@@ -1125,6 +1137,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>Saves the columns' order, width and visibility.</summary>
         Public Sub SaveLayoutToXml(path As String)
             LayoutTable().WriteXml(path, XmlWriteMode.WriteSchema)
+        End Sub
+
+        Public Sub SaveLayoutToXml(path As String, options As OptionsLayoutBase)
+            SaveLayoutToXml(path)
         End Sub
 
         Private Function LayoutTable() As DataTable
@@ -1163,7 +1179,22 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Property BestFitMaxRowCount As Integer = -1
         Public Property ScrollStyle As ScrollStyleFlags
+        ''' <summary>Raised by a column's filter dialog, a filter's display text and each row's filter test; the stand-in filters through its DataView's RowFilter and shows no filter dialog, so it raises none of them.</summary>
+        Public Event CustomFilterDialog As CustomFilterDialogEventHandler
+        Public Event CustomFilterDisplayText As Global.DevExpress.XtraEditors.Controls.ConvertEditValueEventHandler
+        Public Event CustomRowFilter As Global.DevExpress.XtraGrid.Views.Base.RowFilterEventHandler
     End Class
+
+    Public Class CustomFilterDialogEventArgs
+        Inherits EventArgs
+        Public Sub New(column As GridColumn)
+            Me.Column = column
+        End Sub
+        Public ReadOnly Property Column As GridColumn
+        Public Property Handled As Boolean
+    End Class
+
+    Public Delegate Sub CustomFilterDialogEventHandler(sender As Object, e As CustomFilterDialogEventArgs)
 
     ''' <summary>How a grid view scrolls while its scroll bar is dragged.</summary>
     <Flags>

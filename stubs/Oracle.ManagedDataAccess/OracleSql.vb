@@ -1,6 +1,6 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
-' project's SQL needs: ":name" binds, "(+)" outer joins, sequence.NEXTVAL/CURRVAL, SYSDATE, ROWNUM, database links
+' project's SQL needs: ":name" binds, "(+)" outer joins, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
 ' (table@link names a table of this database) and the names of packaged procedures. String
 ' literals, quoted names and comments are left as they are.
 Imports System.Text
@@ -10,8 +10,10 @@ Namespace Oracle.ManagedDataAccess.Client
     Friend Module OracleSql
         Private ReadOnly Masked As New Regex(ChrW(1) & "(\d+)" & ChrW(2))
         Private ReadOnly Bind As New Regex("(?<![:\w]):([A-Za-z_][\w$#]*|\d+)")
+        ' The first rewrite sends TRIM(x) as btrim(x), which db/120 also gives for a number or a date, as Oracle trims those.
         Private ReadOnly Rewrites As (Pattern As Regex, Replacement As String)() = {
-            (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.NEXTVAL\b", RegexOptions.IgnoreCase), "nextval('$1')"),
+            (New Regex("(?<![\w.$#])TRIM\s*\((?!\s*(LEADING|TRAILING|BOTH)\b)", RegexOptions.IgnoreCase), "btrim("),
+            (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.NEXTVAL\b(?:@[A-Za-z_][\w$#]*)?", RegexOptions.IgnoreCase), "nextval('$1')"),
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.CURRVAL\b", RegexOptions.IgnoreCase), "currval('$1')"),
             (New Regex("(?<![\w.])SYSDATE\b(?!\s*\()", RegexOptions.IgnoreCase), "oracle.sysdate()"),
             (New Regex("(?<![\w.])ROWNUM\s*>\s*0\b", RegexOptions.IgnoreCase), "1 = 1"),

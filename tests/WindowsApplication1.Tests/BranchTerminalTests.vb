@@ -38,12 +38,12 @@ Public Class BranchTerminalTests
         Dim menu As New WindowsApplication1.frmMenu()
         Dim opened As Form = Nothing, wasShown As Boolean
         Dim shown = AnsweringYes(Sub()
-                                             menu.Show()
-                                             opened = OpenFromMenu(menu, item)
-                                             wasShown = opened IsNot Nothing AndAlso opened.Visible
-                                             If opened IsNot Nothing Then opened.Dispose()
-                                             menu.Hide()
-                                         End Sub)
+                                     menu.Show()
+                                     opened = OpenFromMenu(menu, item)
+                                     wasShown = opened IsNot Nothing AndAlso opened.Visible
+                                     If opened IsNot Nothing Then opened.Dispose()
+                                     menu.Hide()
+                                 End Sub)
         Assert.True(wasShown, String.Join(" | ", shown))
         Assert.Equal(screen, opened.GetType().Name)
     End Sub
@@ -71,9 +71,10 @@ Public Class BranchTerminalTests
 
     ''' <summary>Clicks the screen's toolbar button of that caption (LD_ToolBar names each button by it).</summary>
     Private Shared Sub Toolbar(screen As Form, name As String)
-        ' The framework screens (FrmCore) carry their toolbar in the menu bar control mnuBarAutomate.
-        Dim holder As Object = If(screen.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing, Field(Of Control)(screen, "mnuBarAutomate"), screen)
-        Dim bar = CType(holder.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(holder), DevExpress.XtraBars.BarManager)
+        ' The screen's own bar manager, or for the framework screens (FrmCore) the one of their menu bar control.
+        Dim holder As Object = If(screen.Controls.Find("mnuBarAutomate", True).FirstOrDefault(), screen)
+        Dim bar = holder.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Select(Function(f) TryCast(f.GetValue(holder), DevExpress.XtraBars.BarManager)).First(Function(b) b IsNot Nothing AndAlso b.Items.Count > 0)
         bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(b) b.Name = name).PerformClick()
         Application.DoEvents()
     End Sub
@@ -189,6 +190,189 @@ Public Class BranchTerminalTests
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("HO/Y", listed)
+    End Sub
+
+    ''' <summary>The back office terminal master saves a new terminal's codes for the chosen firm and lists it.</summary>
+    <Fact>
+    Public Sub BackOfficeTerminalIsSavedAndListed()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim terminals As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuLdBackOfficeTerminal")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmbFirmNumber").EditValue = "1"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leexchangeCode").EditValue = "NSE"
+                                     Field(Of Control)(screen, "cTxtTerminalNo").Text = "T0002"
+                                     Field(Of Control)(screen, "cTxtIncludeExcludeCode").Text = "INC01"
+                                     Field(Of Control)(screen, "cTxtJobbingClient").Text = "C0001"
+                                     Field(Of Control)(screen, "cTxtDeliveryCode").Text = "D0001"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeProductCategory").EditValue = 1D
+                                     Field(Of Control)(screen, "cTxtdelCharInCode").Text = "X"
+                                     Toolbar(screen, "Save")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwTerminalParam")
+                                     For r = 0 To grid.RowCount - 1
+                                         terminals.Add(CStr(grid.GetRowCellValue(r, "Terminal Code")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("T0002", terminals)
+    End Sub
+
+    ''' <summary>The CTCL terminal master activates a new CTCL id for the chosen firm, with its terminal, approved person and allotment details, and lists it when opened again.</summary>
+    <Fact>
+    Public Sub CtclTerminalIsActivatedAndListed()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim ids As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmbFirmNumber").EditValue = "1"
+                                     For Each box In {"cTxtLeasedLineID", "cTxtUserID", "cTxtAddress1", "cTxtAddress2", "cTxtAddress3", "cTxtContactPerson",
+                                                      "cTxtAPSName", "cTxtAPSFatherName", "cTxtAPSResidential", "cTxtAPSAdderess1", "cTxtAPSAddress2",
+                                                      "cTxtAPDPermanentAdd1", "cTxtPermanentAdd2", "cTxtAPDPermanentAdd3"}
+                                         Field(Of Control)(screen, box).Text = box.Substring(4).ToUpperInvariant()
+                                     Next
+                                     For Each city In {"cTxtAPSCity", "cTxtAPDPermCity"}
+                                         Field(Of Control)(screen, city).Text = "MUMBAI"
+                                     Next
+                                     For Each pin In {"cTxtPinCode", "cTxtAPDPincode", "cTxtAPDPermntPincode"}
+                                         Field(Of Control)(screen, pin).Text = "400001"
+                                     Next
+                                     Field(Of Control)(screen, "cTxtTelephone").Text = "02212345678"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeCity").EditValue = "MUMBAI"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeCTCLState").EditValue = "MAHARASHTRA"
+                                     Field(Of DevExpress.XtraEditors.DateEdit)(screen, "DtAPSDOF").DateTime = New Date(1980, 3, 5)
+                                     Field(Of Control)(screen, "cTxtODCtclNo").Text = "100000000000002"
+                                     Field(Of DevExpress.XtraEditors.DateEdit)(screen, "DtODAlloted").DateTime = New Date(2024, 4, 1)
+                                     Toolbar(screen, "Save")
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                     menu = New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCTCLTerminal")
+                                     For r = 0 To grid.RowCount - 1
+                                         ids.Add(CStr(grid.GetRowCellValue(r, "CTCL ID No")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("100000000000002", ids)
+    End Sub
+
+    ''' <summary>The L&amp;D branch master creates a branch for the ticked firm and lists it among the branches.</summary>
+    <Fact>
+    Public Sub BranchIsCreatedForTheTickedFirm()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim branches As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuldbranchmaster")
+                                     Toolbar(screen, "Add")
+                                     Field(Of Control)(screen, "ctxtbranchcode").Text = "FORT"
+                                     Field(Of Control)(screen, "ctxtbranchname").Text = "FORT BRANCH"
+                                     Field(Of Control)(screen, "ctxtbranchaddress1").Text = "1 MAIN ROAD"
+                                     Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldfirmname").SetRowCellValue(0, "SEL", 1)
+                                     Toolbar(screen, "Save")
+                                     Dim list = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldbranchdetails")
+                                     For r = 0 To list.RowCount - 1
+                                         branches.Add(CStr(list.GetRowCellValue(r, "BRANCHCODE")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("FORT", branches)
+    End Sub
+
+    ''' <summary>The CTCL terminal master saves a terminal with its replacing client code and product for the chosen firm and lists it.</summary>
+    <Fact>
+    Public Sub CtclTerminalCodeIsSavedAndListed()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim terminals As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuCTCLTermMast")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmboFirmNumber").EditValue = "1"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leexchange").EditValue = "NSE"
+                                     Field(Of Control)(screen, "cTxtTerminal").Text = "GT01"
+                                     Field(Of Control)(screen, "cTxtClientCodeBegning").Text = "A"
+                                     Field(Of Control)(screen, "cTXtReplaceClientCode").Text = "C0001"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeProductProduction").EditValue = 1D
+                                     Field(Of Control)(screen, "cTxtCTCLTerminalID").Text = "CTID0001"
+                                     Toolbar(screen, "Save")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCTCLTerminal")
+                                     For r = 0 To grid.RowCount - 1
+                                         terminals.Add(CStr(grid.GetRowCellValue(r, "Teminal")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("GT01", terminals)
+    End Sub
+
+    ''' <summary>The IP master's Excel button writes its list to the output folder; the file read back holds the addresses.</summary>
+    <Fact>
+    Public Sub IpListIsExportedToExcel()
+        LogIn()
+        Dim folder = CStr(GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcLocalOutPutFolder").GetValue(Nothing))
+        IO.Directory.CreateDirectory(folder.Replace("\", "/"))
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuIpMaster")
+                                     Toolbar(screen, "Excel")
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Dim message = shown.Single(Function(m) m.Contains("File Exported Successfully To : "))
+        Dim file = message.Substring(message.IndexOf(" : ") + 3).Replace("\", "/")
+        Dim text As New Text.StringBuilder
+        Using zip = IO.Compression.ZipFile.OpenRead(file)
+            For Each part In zip.Entries
+                Using reader As New IO.StreamReader(part.Open())
+                    text.Append(reader.ReadToEnd())
+                End Using
+            Next
+        End Using
+        Assert.Contains("10.0.0.1", text.ToString())
+    End Sub
+
+    ''' <summary>The NEAT terminal master registers a machine for the chosen firm and lists it.</summary>
+    <Fact>
+    Public Sub NeatTerminalIsRegistered()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim machines As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuNeatTerminalRegistration")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1"
+                                     Field(Of Control)(screen, "cTxtNeatTerminalMachine").Text = "NEATPC01"
+                                     Field(Of Control)(screen, "CmbSegment").Text = "Cash"
+                                     Field(Of Control)(screen, "cTxtTerminalID").Text = "NEAT0001"
+                                     Toolbar(screen, "Save")
+                                     Dim all = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVWAllData")
+                                     For r = 0 To all.RowCount - 1
+                                         machines.Add(CStr(all.GetRowCellValue(r, all.Columns(0))))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("NEATPC01", machines)
     End Sub
 
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
