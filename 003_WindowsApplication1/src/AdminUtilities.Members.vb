@@ -198,3 +198,213 @@ Partial Public Class frmDisplaySetting
         Return Ftptransfer(pcFolder, pcFileName)
     End Function
 End Class
+
+' FrmEmailSending's names of the other program that it was written in: its settings, its mail server (this
+' program's e-mail settings), its data calls (this program's LD_DataTable) and its error display.
+Public NotInheritable Class SysDef
+    Public Shared DatabaseType As String = "Oracle"
+    Public Shared ReadOnly Property LoginUser As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Public Shared Property DataSource As String
+        Get
+            Return gcDataString(0)
+        End Get
+        Set(value As String)
+            gcDataString(0) = value
+        End Set
+    End Property
+    Public Shared Property DbUser As String
+        Get
+            Return gcUserId
+        End Get
+        Set(value As String)
+            gcUserId = value
+        End Set
+    End Property
+    Public Shared ReadOnly Property DbPassword As String()
+        Get
+            Return {gcUserPass}
+        End Get
+    End Property
+End Class
+
+Public NotInheritable Class modGlobal
+    Public Shared strClientCode As String = "0"
+    Public Shared strEmailType As String = "GS"
+    Public Shared strRandomKey As String = ""
+    Public Shared strServerName As String = ""
+    Public Shared strDatabaseName As String = ""
+    Public Shared strServerPort() As String = {""}
+    Public Shared ReadOnly Property objConnection As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Public Shared ReadOnly Property strSmtpHost As String
+        Get
+            Return gcEmailHost
+        End Get
+    End Property
+    Public Shared ReadOnly Property intSmtpPort As Integer
+        Get
+            Return gnEmailPort
+        End Get
+    End Property
+    Public Shared ReadOnly Property strSmtpUser As String
+        Get
+            Return gcemailuserid
+        End Get
+    End Property
+    Public Shared ReadOnly Property strSmtpPassword As String
+        Get
+            Return gcemailpass
+        End Get
+    End Property
+    Public Shared ReadOnly Property strMailFrom As String
+        Get
+            Return gcEmailfrom
+        End Get
+    End Property
+    Public Shared blnEnableSsl As Boolean
+    Public Shared Sub ShowMessage(ByVal pcText As String, ByVal pcCaption As String, ByVal poButtons As MessageBoxButtons,
+                                  ByVal poIcon As MessageBoxIcon, ByVal frm As Form)
+        DevExpress.XtraEditors.XtraMessageBox.Show(pcText, frm.Text, poButtons, poIcon)
+    End Sub
+    Public Shared Sub ShowErrorMessage(ByVal pcText As String, ByVal frm As Form)
+        DevExpress.XtraEditors.XtraMessageBox.Show(pcText, frm.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Sub
+End Class
+
+Public NotInheritable Class modDatabase
+    Public Shared Function GetDataTable(ByVal pcSql As String, ByVal pcServer As String, ByVal pcDatabase As String, ByVal pcPort As String,
+                                        ByRef pcError As String, ByVal pcFlag As String) As DataTable
+        Return LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), pcError)
+    End Function
+    Public Shared Function ExecuteScalar(ByVal pcSql As String, ByVal poTransaction As Object) As Object
+        Dim lcError As String = ""
+        Dim loTable = LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), lcError)
+        Return If(loTable Is Nothing OrElse loTable.Rows.Count = 0, Nothing, loTable.Rows(0)(0))
+    End Function
+End Class
+
+Public NotInheritable Class DataAccess
+    Public Shared Function FilDataTable(ByVal pcSql As String, ByVal pcDataSource As String, ByVal pcUser As String, ByVal pcPassword As String,
+                                        ByRef pcReference As String, ByVal pcDatabaseType As String) As DataTable
+        Return LD_DataTable(pcSql, pcUser, pcPassword, pcDataSource, pcReference)
+    End Function
+End Class
+
+Public NotInheritable Class cProgress
+    Public Shared SETUP_Sql_Or_Oracle As String = "ORACLE"
+    Public Shared Sub ShowExceptionMsg(ByVal ex As Exception, ByVal frm As Form)
+        CatchOperations(ex, frm)
+    End Sub
+End Class
+
+Partial Public Class FrmEmailSending
+    ' Its builders (the clsUtility the form makes), their connection and encryption flag, the company and
+    ' e-mail codes its reports take, the detail query, the attachment and the mail server of both versions.
+    Private ReadOnly Property ObjUtility As TORVEDOR.clsUtility
+        Get
+            Return ObjClass
+        End Get
+    End Property
+    Private ReadOnly Property objclsconn As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private gstrSSOw1 As String = "0"
+    Private gstrCompID As String = ""
+    Private gstrSSSCompName As String = ""
+    Private arrEcodeEmail() As String = {""}
+    Private strAttachmentPath As String
+    Private dtAlloc As DataTable
+    Private txt As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Private Const gc_product As String = "ZENSATRO"
+    Private Const ConstExit As String = "Are you sure you want to exit?"
+    Private Const gb_DBCCM As Integer = 1
+    Private gb_DBCURRENT As Integer = gb_DBCCM
+    Private ReadOnly Property gHost As String
+        Get
+            Return gcEmailHost
+        End Get
+    End Property
+    Private ReadOnly Property gPort As Integer
+        Get
+            Return gnEmailPort
+        End Get
+    End Property
+    Private ReadOnly Property gUserId As String
+        Get
+            Return gcemailuserid
+        End Get
+    End Property
+    Private ReadOnly Property gPassword As String
+        Get
+            Return gcemailpass
+        End Get
+    End Property
+    Private ReadOnly Property gSenderId As String
+        Get
+            Return gcEmailfrom
+        End Get
+    End Property
+    Private gIsTLS As Boolean
+    Private ReadOnly Property ccEmailhost As String
+        Get
+            Return gcEmailHost
+        End Get
+    End Property
+    Private ReadOnly Property ccEmailpost As Integer
+        Get
+            Return gnEmailPort
+        End Get
+    End Property
+    Private ReadOnly Property ccEmailusername As String
+        Get
+            Return gcemailuserid
+        End Get
+    End Property
+    Private ReadOnly Property ccEmailps As String
+        Get
+            Return gcemailpass
+        End Get
+    End Property
+    Private ReadOnly Property ccEmailfrom As String
+        Get
+            Return gcEmailfrom
+        End Get
+    End Property
+    Private ccEmailssl As Boolean
+    Private ReadOnly objWorkFlowCls As New WorkFlowDetail
+    ' The columns its mail text reads from the loaded report (the grid makes the report's own columns).
+    Private grConNameClient, grConMobileClient, grConEmailID, grCcAddress1, grCcAddress2, grConcSendMail, grColEmailFormat,
+        grcClientGroupFooter, grcGroupName, grConCompId, grConFileNo, grConClientID, grcAuditTeam As New DevExpress.XtraGrid.Columns.GridColumn
+
+    ' The report mails: each selected row's mail, as the preview of that row sends it; Clear empties the report.
+    Private Sub EmailPDFReportAdd()
+        For intRow As Integer = 0 To GrVwMain.RowCount - 1
+            If GrVwMain.GetRowCellValue(intRow, "isSelected").ToString.Trim = 1 Then cmdPreviewEmail_Click(intRow)
+        Next
+    End Sub
+    Private Sub EmailMOMAttendance()
+        EmailPDFReportAdd()
+    End Sub
+    Private Sub EmailAttendanceSummary(ByVal intRow As Integer)
+        cmdPreviewEmail_Click(intRow)
+    End Sub
+    Private Sub btnClear_Click(sender As Object, e As EventArgs)
+        GrConMain.DataSource = Nothing
+    End Sub
+
+    Friend Class WorkFlowDetail
+        Public Function GetdetailData(ByVal pcSql As String, ByVal pcCompId As String, ByVal pcCompName As String, ByVal pcEmpCode As String,
+                                      ByRef pcResponse As String, ByVal pcFlag As String) As DataTable
+            Return LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), pcResponse)
+        End Function
+    End Class
+End Class

@@ -11,7 +11,7 @@ Partial Public Class FrmEmailSending
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private structDataType As Object
-    Private clsutil As TORVEDOR.clsUtility
+    Private clsutil As New TORVEDOR.clsUtility
     ''' <summary>
     ''' Runs on form load: fills CboReportType with the clients the logged-in user may send to,
     ''' selects the first and sets the default sending options.

@@ -315,13 +315,6 @@ Partial Public Class frmMenu
         mnuImpNACHResponse.Enabled = False
     End Sub
 
-    Private Sub mnuDailyEmailDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDailyEmailDetails.ItemClick
-        MainformDisplay()
-        FrmEmailSending.MdiParent = Me
-        FrmEmailSending.Show()
-        mnuDailyEmailDetails.Enabled = False
-    End Sub
-
     Private Sub mnuDPSchemeDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDPSchemeDetails.ItemClick
         Dim pnAction As String = "IMPDPSCHEMEDET"
         Dim pnReason As String = ""

@@ -85,4 +85,11 @@ Partial Public Class frmMenu
         mnuCIPScoreBranchMaster.Enabled = False
     End Sub
 
+
+    Private Sub mnuDailyEmailDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDailyEmailDetails.ItemClick
+        MainformDisplay()
+        FrmEmailSending.MdiParent = Me
+        FrmEmailSending.Show()
+        mnuDailyEmailDetails.Enabled = False
+    End Sub
 End Class

@@ -336,4 +336,21 @@ Public Class AdminUtilitiesTests
             menu.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub DailyEmailDetailsOpensAndSaysWhenNoStaffIsRegistered()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim shown As New List(Of String)
+            Dim screen = CType(Nothing, WindowsApplication1.FrmEmailSending)
+            shown = AnsweringYes(Sub() screen = Open(Of WindowsApplication1.FrmEmailSending)(menu, "mnuDailyEmailDetails"))
+            Assert.True(screen.Visible, String.Join(" | ", shown))
+            Assert.Contains(shown, Function(s) s.StartsWith("No Staff Registered in "))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
 End Class
