@@ -32,13 +32,20 @@ Public Class AdminUtilitiesTests
         Return menu
     End Function
 
-    ''' <summary>Runs the action answering Yes to each question the program asks; gives the texts it showed.</summary>
-    Private Shared Function AnsweringYes(action As Action) As List(Of String)
+    ''' <summary>Runs the action answering Yes to each question the program asks (and picking the file in a file
+    ''' dialog); gives the texts it showed.</summary>
+    Private Shared Function AnsweringYes(action As Action, Optional file As String = Nothing) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
                                    ' Mono's message box draws its text, which it holds in msgbox_text.
+                                   Dim name = AllControls(f).OfType(Of ComboBox)().FirstOrDefault()
+                                   If file IsNot Nothing AndAlso name IsNot Nothing Then
+                                       name.Text = file
+                                       AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                       Continue For
+                                   End If
                                    Dim text = f.GetType().GetField("msgbox_text", Hidden)
                                    shown.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
                                    Dim yes = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
@@ -346,6 +353,64 @@ Public Class AdminUtilitiesTests
             shown = AnsweringYes(Sub() screen = Open(Of WindowsApplication1.FrmEmailSending)(menu, "mnuDailyEmailDetails"))
             Assert.True(screen.Visible, String.Join(" | ", shown))
             Assert.Contains(shown, Function(s) s.StartsWith("No Staff Registered in "))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UpdateLicenseRefusesAFileThatIsNoLicence()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Dim file = Path.Combine(Path.GetTempPath(), "NotALicence.Lic")
+        IO.File.WriteAllText(file, "made up")
+        Try
+            Dim shown = AnsweringYes(Sub() CType(Member(menu, "mnuUpdateLicense"), DevExpress.XtraBars.BarItem).PerformClick(), file)
+            Assert.Equal({"Do you want to Import License File", "Invalid License File"}, shown)
+        Finally
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MyExcelOpensTheSpreadsheetAndCrossVerifyTakesItsRole()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Assert.Equal({"My Excel"}, AnsweringYes(Sub() CType(Member(menu, "mnuMyExcel"), DevExpress.XtraBars.BarItem).PerformClick()))
+            Dim verify = CType(Member(menu, "mnuclcrossverify"), DevExpress.XtraBars.BarItem)
+            LoginTests.Answering(Sub() verify.PerformClick())
+            Assert.False(verify.Enabled)
+        Finally
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExitIsRefusedWhileAScreenIsOpen()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.FrmDomainName)(menu, "mnuDomainname")
+            Dim quit = CType(Member(menu, "menuexitt"), DevExpress.XtraBars.BarItem)
+            Assert.Equal({"Do You Want To Exit", "Cannot Quit the Application, Form " & screen.Text & " is open. "}, AnsweringYes(Sub() quit.PerformClick()))
+            Assert.True(menu.Visible)
+        Finally
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReloginAsksForTheUserThenLogsInAgain()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim relogin = Open(Of WindowsApplication1.frmRelogin)(menu, "mnuRelogin")
+            Dim connect = CType(Member(relogin, "cmdConnect"), Control)
+            Assert.Equal({"Please Enter the user name"}, AnsweringYes(Sub() CType(connect, Object).PerformClick()))
+            CType(Member(relogin, "ctxtUser"), Control).Text = "CCMADMIN"
+            CType(Member(relogin, "ctxtPassword"), Control).Text = "Ccm12345"
+            ' The login goes through frmLogin's own connect; it shows nothing when the user and password are right.
+            Assert.Empty(AnsweringYes(Sub() CType(connect, Object).PerformClick()))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
