@@ -171,3 +171,16 @@ BEGIN
   END LOOP;
   oresult := '99Menu Rights Saved Successfully';
 END $$;
+
+-- frmreleasenote: the release notes, per version (company 0000 for every company), with two seeded notes.
+CREATE TABLE zensatro.tblccmupdate (
+    ccompcd varchar(4),
+    nversionno numeric,
+    coption varchar(200),
+    cdescription varchar(4000),
+    ctype varchar(20),
+    ddate date
+);
+INSERT INTO zensatro.tblccmupdate (ccompcd, nversionno, coption, cdescription, ctype, ddate) VALUES
+('0000', 1001, 'Create User', 'Users are made with their roles and menu rights', 'New Change', DATE '2026-12-01'),
+('0000', 1002, 'Edit Watermark', 'The report watermark is kept in the database', 'New Change', DATE '2026-12-14');

@@ -418,4 +418,26 @@ Public Class AdminUtilitiesTests
             menu.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ReleaseNotesListTheNotesOfTheVersionsAsked()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim notes = Open(Of WindowsApplication1.frmreleasenote)(menu, "mnuhelpupdates")
+            CType(Member(notes, "ctxtversionnoFrom"), Control).Text = "1001"
+            CType(Member(notes, "ctxtversionnoTo"), Control).Text = "1002"
+            LoginTests.Answering(Sub() Toolbar(notes, "Refresh"))
+            Dim rows = CType(CType(Member(notes, "grConUpdates"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            Assert.Equal({"Edit Watermark", "Create User"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Option"))))
+            CType(Member(notes, "ctxtversionnoTo"), Control).Text = ""
+            LoginTests.Answering(Sub() Toolbar(notes, "Refresh"))
+            rows = CType(CType(Member(notes, "grConUpdates"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            Assert.Equal({"Create User"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Option"))))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
 End Class
