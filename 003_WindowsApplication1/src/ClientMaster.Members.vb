@@ -135,7 +135,7 @@ Friend Module ClientMasterLayout
                 If view IsNot Nothing Then view.Columns.Add(CType(part, DevExpress.XtraGrid.Columns.GridColumn))
             ElseIf TypeOf part Is DevExpress.XtraLayout.LayoutControl Then
                 If part IsNot lc Then loose.Add(CType(part, Control))
-            ElseIf TypeOf part Is Control Then
+            ElseIf TypeOf part Is Control AndAlso Not TypeOf part Is Form AndAlso Not TypeOf part Is ToolStripDropDown Then
                 loose.Add(CType(part, Control))
             ElseIf TypeOf part Is DevExpress.XtraLayout.LayoutControlItem AndAlso loose.Count > 0 Then
                 Dim item = CType(part, DevExpress.XtraLayout.LayoutControlItem)

@@ -43,19 +43,6 @@ Partial Public Class frmMenu
         frm.Show()
     End Sub
 
-    Private Sub ClientInfoforacchange_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ClientInfoforacchange.ItemClick
-        pCalledFromQuickSearch = False
-        ' These globals are set before FrmClientMaster_New is shown. The related menu entries are
-        ' disabled together with this one.
-        gcClmastOption = "changeactype"
-        Clientinfoforretransmit.Enabled = False
-        Call MainformDisplay()
-        MastInfo.Enabled = False
-        ClientInfoforacchange.Enabled = False
-        FrmClientMaster_New.MdiParent = Me
-        FrmClientMaster_New.Show()
-    End Sub
-
     Private Sub mnuCDSLSubFamily_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLSubFamily.ItemClick
         Call MainformDisplay()
         FrmCDSLSubFamily.MdiParent = Me

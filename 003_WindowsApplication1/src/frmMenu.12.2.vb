@@ -175,4 +175,17 @@ Partial Public Class frmMenu
         mnuLdCTCLTerminal.Enabled = False
     End Sub
 
+    Private Sub ClientInfoforacchange_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ClientInfoforacchange.ItemClick
+        pCalledFromQuickSearch = False
+        ' These globals are set before FrmClientMaster_New is shown. The related menu entries are
+        ' disabled together with this one.
+        gcClmastOption = "changeactype"
+        Clientinfoforretransmit.Enabled = False
+        Call MainformDisplay()
+        MastInfo.Enabled = False
+        ClientInfoforacchange.Enabled = False
+        FrmClientMaster_New.MdiParent = Me
+        FrmClientMaster_New.Show()
+    End Sub
+
 End Class

@@ -278,4 +278,30 @@ Partial Public Class frmMenu
         Me.mnureason.Enabled = False
     End Sub
 
+    Private Sub MastInfo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MastInfo.ItemClick
+        '' check LdSchil dll for BUG-5791
+        'Bug 5946
+        If gCompanyinfo(16) = "0035" Then
+            ' For company code "0035" the client master needs LdSchil.dll in the startup folder. A
+            ' missing file stops here, before any item is disabled.
+            If Not File.Exists(Application.StartupPath & "\LdSchil.dll") Then
+                XtraMessageBox.Show("LdSchil dll Not Found,Please update ", Me.Text)
+                Exit Sub
+            End If
+        End If
+        'Bug 5946
+        If lcCheckConnect = "Y" Then
+            ' These globals are set before the form is shown. When lcCheckConnect is not "Y", a
+            ' click does nothing at all.
+            pCalledFromQuickSearch = False
+            gcClmastOption = "MasterInfo"
+            MainformDisplay()
+            MastInfo.Enabled = False
+            'Bug-6168 disable retransmit button 
+            Me.Clientinfoforretransmit.Enabled = False
+            FrmClientMaster_New.MdiParent = Me
+            FrmClientMaster_New.Show()
+        End If
+    End Sub
+
 End Class

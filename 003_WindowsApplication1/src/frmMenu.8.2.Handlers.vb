@@ -160,30 +160,6 @@ Partial Public Class frmMenu
         menuclquery.Enabled = False
     End Sub
 
-    Private Sub Clientinfoforretransmit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Clientinfoforretransmit.ItemClick
-        ' Only when gCompanyinfo(16) is "0035" must LdSchil.dll exist in the startup folder, and
-        ' the screen is refused without it.
-        If gCompanyinfo(16) = "0035" Then
-            If Not System.IO.File.Exists(Application.StartupPath & "\LdSchil.dll") Then
-                DevExpress.XtraEditors.XtraMessageBox.Show("LdSchil dll Not Found,Please update ", Me.Text)
-                Exit Sub
-            End If
-        End If
-
-        Dim prole As String = "CLIENTMODIFICATION"
-        Dim pchoice As String = "Client Modification"
-        If Checkrole(prole, pchoice) = False Then Exit Sub
-        ' Both mode globals are assigned before the client master is shown, and MastInfo is
-        ' disabled with this entry while the screen is open.
-        pCalledFromQuickSearch = False
-        gcClmastOption = "RetrasnmitMasterInfo"
-        Clientinfoforretransmit.Enabled = False
-        MainformDisplay()
-        MastInfo.Enabled = False
-        FrmClientMaster_New.MdiParent = Me
-        FrmClientMaster_New.Show()
-    End Sub
-
     Private Sub mnuutireport1_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport1.ItemClick
         Dim frmscommon20 As New frmcomrpt
         frmscommon20.MdiParent = Me

@@ -1,0 +1,83 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The client master (groups A1-client-master and A1-client-master-tabs) as frmMenu opens it for the seeded user after
+' the HO login, against the local database (db/start.sh). Needs an X display.
+Public Class ClientMasterTests
+    Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
+
+    Private Shared Sub LogIn()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+    End Sub
+
+    Private Shared Function Member(Of T)(owner As Object, name As String) As T
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim f = owner.GetType().GetField("_" & name, flags)
+        If f Is Nothing Then f = owner.GetType().GetField(name, flags)
+        Return CType(f.GetValue(owner), T)
+    End Function
+
+    ''' <summary>Clicks the menu item as the user does and gives the screen frmMenu's handler opened, with the messages shown.</summary>
+    Private Shared Function OpenFromMenu(menu As WindowsApplication1.frmMenu, item As String, ByRef shown As List(Of String)) As Form
+        Dim opened As Form = Nothing
+        shown = LoginTests.Answering(Sub()
+                                         menu.Show()
+                                         Member(Of DevExpress.XtraBars.BarItem)(menu, item).PerformClick()
+                                         Application.DoEvents()
+                                         opened = menu.MdiChildren.SingleOrDefault()
+                                     End Sub)
+        Return opened
+    End Function
+
+    Private Shared Function Mode() As String
+        Return CStr(Program.GetType("WindowsApplication1.generalmodule").GetField("gcClmastOption").GetValue(Nothing))
+    End Function
+
+    ''' <summary>Each item that opens the client master opens it in its own mode: new entry, test entry, retransmission
+    ''' and A/c type change; the tabs hold their user controls and these their fields.</summary>
+    <Theory>
+    <InlineData("MastInfo", "MasterInfo")>
+    <InlineData("mnuclientmasternew", "MasterInfo")>
+    <InlineData("Clientinfoforretransmit", "RetrasnmitMasterInfo")>
+    <InlineData("ClientInfoforacchange", "changeactype")>
+    Public Sub MenuItemOpensTheClientMasterInItsMode(item As String, expectedMode As String)
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, item, shown)
+        Try
+            Assert.NotNull(screen)
+            Assert.Equal("FrmClientMaster_New", screen.GetType().Name)
+            Assert.True(screen.Visible)
+            Assert.Equal(expectedMode, Mode())
+            Dim genInfo = Member(Of Control)(screen, "loUsrGenInfo")
+            Assert.Same(Member(Of Control)(screen, "tabgeneralinfo"), genInfo.Parent)
+            Assert.NotNull(Member(Of Control)(genInfo, "ctxtGenfirstname"))
+            Dim ld = Member(Of Control)(screen, "loUsrLDDetails")
+            Assert.Same(Member(Of Control)(screen, "tablddetails"), ld.Parent)
+            Assert.Same(ld, Member(Of Control)(ld, "ctxtldowncode").Parent.Parent)
+        Finally
+            screen?.Close()
+            menu.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NsdlMultiDpRecordsOpenFromTheirMenuItem()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "mnuViewNSDLMultiDPRec", shown)
+        Try
+            Assert.Equal("frmShowMultiDPNSDL", screen.GetType().Name)
+            Assert.True(screen.Visible)
+        Finally
+            screen?.Close()
+            menu.Close()
+        End Try
+    End Sub
+End Class
