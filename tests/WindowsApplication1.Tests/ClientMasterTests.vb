@@ -80,4 +80,25 @@ Public Class ClientMasterTests
             menu.Close()
         End Try
     End Sub
+
+    ''' <summary>The PAN check of the KRA tab (generalmodule.pancheckwithAPI) under the HO login: with no PAN-service
+    ''' certificate set up (no password, so it looks in the certificate store by serial number), it stops before any
+    ''' request, shows its own failure and answers False.</summary>
+    <Fact>
+    Public Sub PanCheckWithoutCertificateShowsItsFailure()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            Dim answer As String = Nothing
+            Dim check = Program.GetType("WindowsApplication1.generalmodule").GetMethod("pancheckwithAPI")
+            shown = LoginTests.Answering(Sub() answer = CStr(check.Invoke(Nothing, New Object() {"ABCDE1234F", screen, False})))
+            Assert.Equal("False", answer)
+            Assert.Equal({"ZENSATRO - PAN Verify"}, shown)
+        Finally
+            screen?.Close()
+            menu.Close()
+        End Try
+    End Sub
 End Class
