@@ -101,4 +101,62 @@ Public Class ClientMasterTests
             menu.Close()
         End Try
     End Sub
+
+    ''' <summary>A Branch login (through the service's host, started as BranchLoginTests starts it) opens the client
+    ''' master from its menu item, and its PAN check goes to the service's pancheckwithAPI, which answers what it
+    ''' reaches: with no PAN-service certificate or URL set, the client shows the check's failure.</summary>
+    <Fact>
+    Public Sub BranchLoginOpensTheClientMasterAndItsPanCheckAsksTheService()
+        Dim lcExe As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
+        Dim loStart As New Diagnostics.ProcessStartInfo("mono", """" & lcExe & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(lcExe)}
+        loStart.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim loginType = Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
+        ' The service's replies unzip where the program writes them (Utility.XMLDirectory).
+        Dim lcOut As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput\")
+        IO.Directory.CreateDirectory(lcOut)
+        GetType(WindowsApplication1.Utility).GetField("XMLDirectory").SetValue(Nothing, lcOut)
+        Using loHost = Diagnostics.Process.Start(loStart)
+            Try
+                For i = 1 To 60
+                    Try
+                        Using loProbe As New Net.Sockets.TcpClient("127.0.0.1", 8733)
+                            Exit For
+                        End Using
+                    Catch ex As Net.Sockets.SocketException
+                        Threading.Thread.Sleep(500)
+                    End Try
+                Next
+                Using login As New WindowsApplication1.frmLogin()
+                    Dim ok As Boolean
+                    LoginTests.Answering(Sub()
+                                             ok = login.OnLoginLoad()
+                                             loginType.SetValue(Nothing, 1)
+                                             ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                         End Sub)
+                    Assert.True(ok)
+                End Using
+                Dim menu As New WindowsApplication1.frmMenu()
+                Dim shown As List(Of String) = Nothing
+                Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+                Try
+                    Assert.Equal("FrmClientMaster_New", screen.GetType().Name)
+                    Dim answer As String = Nothing
+                    Dim check = Program.GetType("WindowsApplication1.generalmodule").GetMethod("pancheckwithAPI")
+                    shown = LoginTests.Answering(Sub() answer = CStr(check.Invoke(Nothing, New Object() {"ABCDE1234F", screen, False})))
+                    Dim loClient As WindowsApplication1.DataProxy.DataServiceClient = Program.GetType("WindowsApplication1.ServiceEndpoint").GetField("CCMServiceClient").GetValue(Nothing)
+                    Dim reply = loClient.pancheckwithAPI("ABCDE1234F", "", "", "", "", "", "", "", "2")
+                    ' The service stops at signing the request (no certificate) and answers its error; the client shows it.
+                    Assert.StartsWith("Err", reply)
+                    Assert.Equal("ZENSATRO - PAN Verify", shown.Last())
+                    Assert.Equal("", answer)
+                Finally
+                    screen?.Close()
+                    menu.Close()
+                End Try
+            Finally
+                loginType.SetValue(Nothing, 0)
+                If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
+            End Try
+        End Using
+    End Sub
 End Class
