@@ -284,35 +284,4 @@ Partial Public Class UsrKRADetails
     End Sub
 
 
-    Private Sub ctxtshkramobile_Validated(sender As Object, e As EventArgs) Handles ctxtshkramobile.Validated
-        If CPubFunctions.CUseKrid.cApplicantType = "" Then
-            Exit Sub
-        End If
-        ' A blank mobile leaves the depository screens holding whatever was copied before.
-        If sender.Text.Trim = "" Then
-            Exit Sub
-        End If
-        Try
-            ' Types 1 and 3 fill one screen, 4 and 6 the other, 5 and 7 both; any other value
-            ' copies nothing.
-            Select Case CPubFunctions.CUseKrid.leAcType.EditValue
-                Case 1, 3
-                    CPubFunctions.CUseKrid.loUsrLDDetails.ctxtldshmobile.Text = sender.Text.Trim
-                    ' The description is copied along with the number so both screens carry the
-                    ' same pair.
-                    CPubFunctions.CUseKrid.loUsrLDDetails.ctxtldshmobile.Properties.AccessibleDescription = sender.Properties.AccessibleDescription.Trim
-                Case 4, 6
-                    CPubFunctions.CUseKrid.loUsrNSDLDetails.ctxtnsdlshmobile.Text = sender.Text.Trim
-                    CPubFunctions.CUseKrid.loUsrNSDLDetails.ctxtnsdlshmobile.Properties.AccessibleDescription = sender.Properties.AccessibleDescription.Trim
-                Case 5, 7
-                    CPubFunctions.CUseKrid.loUsrLDDetails.ctxtldshmobile.Text = sender.Text.Trim
-                    CPubFunctions.CUseKrid.loUsrLDDetails.ctxtldshmobile.Properties.AccessibleDescription = sender.Properties.AccessibleDescription.Trim
-                    CPubFunctions.CUseKrid.loUsrNSDLDetails.ctxtnsdlshmobile.Text = sender.Text.Trim
-                    CPubFunctions.CUseKrid.loUsrNSDLDetails.ctxtnsdlshmobile.Properties.AccessibleDescription = sender.Properties.AccessibleDescription.Trim
-            End Select
-        Catch ex As System.Exception
-            Call CPubFunctions.FuErrorHand(ex, Nothing)
-        End Try
-    End Sub
-
 End Class
