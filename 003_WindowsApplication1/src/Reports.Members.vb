@@ -661,6 +661,103 @@ Public Module ReportMembers
     End Sub
 #End Region
 
+#Region "The MIS, SSL, STCI and brokerage-redemption reports' names for this program's values and helpers"
+    ''' <summary>The MIS queries' settings under another program's name: the institute (company) code, the database
+    ''' type, and its reader, which runs the SQL on the signed-in connection.</summary>
+    Public NotInheritable Class GlobalModule
+        Public Shared InstituteCode As String = ""
+        Public Shared DatabaseType As String = "ORACLE"
+        Public Shared RandomValue As Single
+        Public Shared Function GetDataTable(ByVal p_cSql As String, ByVal p_cType As String) As DataTable
+            Return ReportTable(p_cSql)
+        End Function
+    End Class
+    Public LD_GlobalDBType As String = "ORACLE"
+    Public gnxRand As Single
+    Public salt As String = ""
+    Public gnxSeed As String = ""
+    Public SqlRandomKey As String = ""
+    Public SqlEncryptionMode As String = ""
+    Public gUserID As String = ""
+    ''' <summary>The folder the SSL MIS report saves its spreadsheet to: the program's folder.</summary>
+    Public ReadOnly Property LDcommon As String
+        Get
+            Return Application.StartupPath
+        End Get
+    End Property
+    Public NotInheritable Class ConstFiles
+        Public Const SSLMIS As String = "SSLMIS_"
+    End Class
+    Public NotInheritable Class REF_TYPE
+        Public Const MIS_REPORTS As String = "'MIS_REPORTS'"
+    End Class
+    ''' <summary>Runs a report's SQL with its salt and seed on the signed-in connection.</summary>
+    Public Function LD_GetdatatableDGR(ByVal p_cSql As String, ByVal p_cSalt As String, ByVal p_cSeed As String, ByVal p_cDbType As String, ByVal p_cCondition As String, ByVal p_cGlobalType As String) As DataTable
+        Return ReportTable(p_cSql)
+    End Function
+    Public Function LD_readData(ByVal p_cSql As String, ByVal p_oParams As Object) As DataTable
+        Return ReportTable(p_cSql)
+    End Function
+    ''' <summary>A cell's value as T, or T's default for a null.</summary>
+    Public Function LD_CheckNull(Of T)(ByVal p_oValue As Object) As T
+        If p_oValue Is Nothing OrElse IsDBNull(p_oValue) Then Return Nothing
+        Return CType(p_oValue, T)
+    End Function
+    ''' <summary>Runs a stored procedure with its parameter list on the signed-in connection and gives its table in a set.</summary>
+    Public Function LD_loadFromSP(ByVal p_cProcedure As String, ByVal p_oParams As ArrayList, ByVal p_nType As Integer, ByVal p_oBody As ArrayList, ByRef p_cSql As String) As DataSet
+        Dim loData As New DataSet
+        Dim loTable = TryCast(LD_ExecProcedure(p_cProcedure, p_oParams, gcUserId, gcUserPass, gcDataString(0), p_nType), DataTable)
+        If loTable IsNot Nothing Then loData.Tables.Add(loTable.Copy())
+        Return loData
+    End Function
+    ''' <summary>Exports a grid view's rows for a spreadsheet (frmExcelsheet).</summary>
+    Public Sub GridExport(ByVal p_oView As DevExpress.XtraGrid.Views.Grid.GridView, ByVal p_oOwner As Form, ByVal p_bShow As Boolean, ByVal p_o1 As Object, ByVal p_o2 As Object, ByVal p_b1 As Boolean, ByVal p_b2 As Boolean, ByVal p_b3 As Boolean)
+        frmExcelsheet(CCMUTL.GetGridDataTable(p_oView), p_oOwner, p_bShow, p_o1, p_o2, p_b1, p_b2, p_b3)
+    End Sub
+    Public Sub StylesOfGridView(ByVal p_oView As DevExpress.XtraGrid.Views.Grid.GridView)
+        p_oView.OptionsView.ShowGroupPanel = False
+    End Sub
+    Public Sub ErrorHandler(ByVal ex As Object, Optional ByVal frm As Object = Nothing)
+        CatchOperations(ex, frm)
+    End Sub
+    Public Sub LogException(ByVal ex As Object, Optional ByVal frm As Object = Nothing)
+        CatchOperations(ex, frm)
+    End Sub
+
+    ' The brokerage redemption report's connection settings and helpers, of the program it came from.
+    Public OFFICETYPEID As String = ""
+    Public NotInheritable Class RoleNameList
+        Public Const BROKER As String = "BROKER"
+    End Class
+    Public Function GetOfficeFilter(ByVal p_cColumn As String, ByVal p_cCode As String) As String
+        Return ""
+    End Function
+    Public CorSearchEnableKey As String = ""
+    Public CorRefNo As String = ""
+    Public ConnType As String = ""
+    Public ServerName As String = ""
+    Public DatabaseInfo As String() = New String(2) {}
+    Public ConnectionTimeOut As String = ""
+    Public SchoolName As String = ""
+    Public ProgramStartUp As String = ""
+    Public ProgramExecFilePath As String = ""
+    Public NotInheritable Class ClsDBManager
+        Public Shared Function FillTable(ByVal p_cSql As String, ByVal p_cType As String, ByVal p_cServer As String, ByVal p_cDatabase As String, ByRef p_cError As String, ByVal p_cKey As String) As DataTable
+            Return ReportTable(p_cSql, p_cError)
+        End Function
+    End Class
+    Public NotInheritable Class ClsVariousActns
+        Public Shared Sub ExportToExcel(ByVal p_oTable As DataTable, ByVal p_oOwner As Form, ByVal p_bShow As Boolean, ByVal p_o1 As Object, ByVal p_o2 As Object, ByVal p_b1 As Boolean, ByVal p_b2 As Boolean, ByVal p_b3 As Boolean)
+            frmExcelsheet(p_oTable, p_oOwner, p_bShow, p_o1, p_o2, p_b1, p_b2, p_b3)
+        End Sub
+    End Class
+    ''' <summary>Saves a grid view's rows to the workbook the user named.</summary>
+    Public Function LoadExcelForm(ByVal p_oView As DevExpress.XtraGrid.Views.Grid.GridView, ByVal p_cFile As String, ByVal p_cTitle As String) As Boolean
+        p_oView.ExportToXlsx(p_cFile)
+        Return True
+    End Function
+#End Region
+
     ''' <summary>Runs a report's SQL on the signed-in connection; an error leaves its message in p_cMessage.</summary>
     Public Function ReportTable(ByVal p_cSql As String, Optional ByRef p_cMessage As String = "") As DataTable
         Return LD_DataTable(p_cSql, gcUserId, gcUserPass, gcDataString(0), p_cMessage)
@@ -1062,3 +1159,25 @@ Partial Public Class clsReport
         End Function
     End Class
 End Class
+
+Partial Public Class frmSSLMISReport
+    ''' <summary>The database type(s) its readers name (the type System.Data.DbType would take the name).</summary>
+    Private DBType As String() = {"ORACLE"}
+End Class
+
+Partial Public Class frmRptAccountSummary
+    ''' <summary>The total's label, which the other designer version (frmRptAccountSummary.3.Designer.vb) places.</summary>
+    Friend WithEvents lblTotal As New DevExpress.XtraEditors.LabelControl
+End Class
+
+
+Namespace My.Resources
+    ''' <summary>The account summary's font names, read by name from the resource set, which lacks them.</summary>
+    Friend NotInheritable Class ResMessages
+        Friend Shared ReadOnly Property FontKalamName As String
+            Get
+                Return If(Resources.ResourceManager.GetString("FontKalamName"), Control.DefaultFont.Name)
+            End Get
+        End Property
+    End Class
+End Namespace

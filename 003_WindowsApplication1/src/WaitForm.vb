@@ -55,4 +55,11 @@ Public Class WaitForm
             Instance(pCaption) = value
         End Set
     End Property
+
+    ''' <summary>The SSL MIS report's form: Enable(owner) = True shows the window over the owner, = False closes it.</summary>
+    Public WriteOnly Property Enable(ByVal pOwner As Object) As Boolean
+        Set(ByVal value As Boolean)
+            Instance(pOwner) = value
+        End Set
+    End Property
 End Class

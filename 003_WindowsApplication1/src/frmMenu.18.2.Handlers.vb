@@ -54,11 +54,6 @@ Partial Public Class frmMenu
         FrmBrokFileGen.Show()
     End Sub
 
-    Private Sub mnuRptBrokReduction_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptBrokReduction.ItemClick
-        FrmBrokRedemReport.MdiParent = Me
-        FrmBrokRedemReport.Show()
-    End Sub
-
     Private Sub mnuRecieptExport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRecieptExport.ItemClick
         frmReceiptFileExport.MdiParent = Me
         frmReceiptFileExport.Show()
@@ -104,17 +99,6 @@ Partial Public Class frmMenu
         frmclmastinst.MdiParent = Me
         frmclmastinst.Show()
         mnuinstclmastnew.Enabled = False
-    End Sub
-
-    ''' <summary>
-    ''' Unlike the report commands above, this one calls MainformDisplay before creating its own new
-    ''' window instance.
-    ''' </summary>
-    Private Sub mnuRptAccountSummary_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptAccountSummary.ItemClick
-        MainformDisplay()
-        Dim Frmsummary As New frmRptAccountSummary
-        Frmsummary.MdiParent = Me
-        Frmsummary.Show()
     End Sub
 
     Private Sub mnuCKYCDataReconcile_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCKYCDataReconcile.ItemClick

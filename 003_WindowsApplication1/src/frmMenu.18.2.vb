@@ -16,6 +16,11 @@ Imports BarItem = DevExpress.XtraBars.BarItem
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private Sub mnuRptBrokReduction_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptBrokReduction.ItemClick
+        FrmBrokRedemReport.MdiParent = Me
+        FrmBrokRedemReport.Show()
+    End Sub
+
     Private Sub mnuReEkycDataUpdateReport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuReEkycDataUpdateReport.ItemClick
         ' Each click creates a new frmRptAll, so several report windows can be open at once. This
         ' item is never disabled.
@@ -42,6 +47,17 @@ Partial Public Class frmMenu
         frmrptall.MdiParent = Me
         frmrptall.pnMenuIndex = 59
         frmrptall.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Unlike the report commands above, this one calls MainformDisplay before creating its own new
+    ''' window instance.
+    ''' </summary>
+    Private Sub mnuRptAccountSummary_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRptAccountSummary.ItemClick
+        MainformDisplay()
+        Dim Frmsummary As New frmRptAccountSummary
+        Frmsummary.MdiParent = Me
+        Frmsummary.Show()
     End Sub
 
     Private Sub mnuDocumentDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDocumentDetails.ItemClick

@@ -22,12 +22,6 @@ Partial Public Class frmMenu
         mnuPOAmodification.Enabled = False
     End Sub
 
-    Private Sub mnuSTCIwmsReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSTCIwmsReport.ItemClick
-        frmSTCIwmsReport.MdiParent = Me
-        frmSTCIwmsReport.Show()
-        mnuSTCIwmsReport.Enabled = False
-    End Sub
-
     Private Sub mnuimpckycdata_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimpckycdata.ItemClick
         Dim pnAction As String = "IMPCKYCDATA"
         Dim pnReason As String = ""
@@ -462,12 +456,6 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "Import REL ID/Bank Status File"
         frmImpData.Show()
         mnuImpUTIRelIDBankFile.Enabled = False
-    End Sub
-
-    Private Sub mnuRptSSLMIS_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptSSLMIS.ItemClick
-        frmSSLMISReport.MdiParent = Me
-        frmSSLMISReport.Show()
-        mnuRptSSLMIS.Enabled = False
     End Sub
 
 End Class

@@ -25,6 +25,12 @@ Partial Public Class frmMenu
         mnuPortfolioMaster.Enabled = False
     End Sub
 
+    Private Sub mnuSTCIwmsReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSTCIwmsReport.ItemClick
+        frmSTCIwmsReport.MdiParent = Me
+        frmSTCIwmsReport.Show()
+        mnuSTCIwmsReport.Enabled = False
+    End Sub
+
     Private Sub mnuRptUtiUIDAuth_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUtiUIDAuth.ItemClick
         ' A new frmRptAll is created on each click, so the item is never disabled and several of
         ' these reports can be open side by side.
@@ -53,6 +59,12 @@ Partial Public Class frmMenu
         ofrm.MdiParent = Me
         ofrm.pnMenuIndex = 56
         ofrm.Show()
+    End Sub
+
+    Private Sub mnuRptSSLMIS_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptSSLMIS.ItemClick
+        frmSSLMISReport.MdiParent = Me
+        frmSSLMISReport.Show()
+        mnuRptSSLMIS.Enabled = False
     End Sub
 
     Private Sub mnuMyExcel_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuMyExcel.ItemClick

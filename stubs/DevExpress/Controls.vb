@@ -311,3 +311,12 @@ Namespace DevExpress.XtraEditors
         Indicator
     End Enum
 End Namespace
+
+Namespace DevExpress.XtraEditors
+    Public Enum FormBorderEffect
+        [Default]
+        None
+        Shadow
+        Glow
+    End Enum
+End Namespace

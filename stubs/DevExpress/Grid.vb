@@ -631,3 +631,11 @@ Namespace DevExpress.Data.Linq
         Inherits System.ComponentModel.Component
     End Class
 End Namespace
+
+Namespace DevExpress.XtraGrid
+    ''' <summary>A summary of each group of a grid view, shown under one of its columns in the group footer.</summary>
+    Public Class GridGroupSummaryItem
+        Inherits Columns.GridColumnSummaryItem
+        Public Property ShowInGroupColumnFooter As Columns.GridColumn
+    End Class
+End Namespace

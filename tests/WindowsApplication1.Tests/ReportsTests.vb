@@ -179,4 +179,16 @@ Public Class ReportsTests
             Assert.NotEqual("", from.ErrorText)
         End Using
     End Sub
+
+    <Theory>
+    <InlineData("mnuRptBrokReduction", GetType(WindowsApplication1.FrmBrokRedemReport))>
+    <InlineData("mnuRptAccountSummary", GetType(WindowsApplication1.frmRptAccountSummary))>
+    Public Sub ReportScreenOpensForItsMenuItem(item As String, screen As Type)
+        Using menu = LoggedInMenu()
+            Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
+            Application.DoEvents()
+            Assert.Contains(menu.MdiChildren, Function(f) f.GetType() Is screen AndAlso f.Visible)
+            Assert.Empty(shown)
+        End Using
+    End Sub
 End Class
