@@ -70,6 +70,22 @@ Namespace Global
         Public Function DisplayMessage(ByVal n As Integer) As String
             Return StringTable.GetString(n)
         End Function
+        ' The report screens' readers: captions, lookup columns, filter texts and grid messages by offset.
+        Public Function gp_Rlbl(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function LookUpValueGet(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function LangCapDic(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function gf_list_function(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+        Public Function getMessages(ByVal n As Integer, ByVal p_cLanguage As String, ByVal p_cDatabase As String) As String
+            Return StringTable.GetString(n)
+        End Function
     End Module
 End Namespace
 

@@ -283,16 +283,7 @@ Public Module ReportMembers
     End Sub
 #End Region
 
-#Region "Readers of the hidden string table under the report screens' names (see HiddenStrings.vb)"
-    Public Function gp_Rlbl(ByVal n As Integer) As String
-        Return StringTable.GetString(n)
-    End Function
-    Public Function LookUpValueGet(ByVal n As Integer) As String
-        Return StringTable.GetString(n)
-    End Function
-    Public Function LangCapDic(ByVal n As Integer) As String
-        Return StringTable.GetString(n)
-    End Function
+#Region "Message texts by their code (the hidden string table holds them)"
     ''' <summary>Message texts by their five-digit code, which sit in the same hidden table.</summary>
     Public Function GetResultMsg(ByVal p_cCode As String) As String
         Return Nothing
@@ -585,10 +576,6 @@ Public Module ReportMembers
     Public g_Lan As String = ""
     Public pnDBName As String = ""
     Public gArrSetting As String() = New String(16) {}
-    ''' <summary>The captions and messages of frmRptAll's grids, by their offset in the hidden string table.</summary>
-    Public Function getMessages(ByVal n As Integer, ByVal p_cLanguage As String, ByVal p_cDatabase As String) As String
-        Return StringTable.GetString(n)
-    End Function
     ''' <summary>Readies a grid view for its report (another program's column layout); the grid keeps the columns of its data.</summary>
     Public Sub SetPLU(ByVal p_oView As DevExpress.XtraGrid.Views.Grid.GridView)
     End Sub
@@ -612,9 +599,6 @@ Public Module ReportMembers
     End Function
     Public Function DateFormatReportCtrl(ByVal p_oDate As DevExpress.XtraEditors.DateEdit, ByVal p_cMsg As String) As String
         Return ValidateDate(p_oDate, p_cMsg)
-    End Function
-    Public Function gf_list_function(ByVal n As Integer) As String
-        Return StringTable.GetString(n)
     End Function
 
     ''' <summary>Hands a report's rows to a spreadsheet: they are written as a comma-separated file named after the
