@@ -50,6 +50,34 @@ Partial Public Class frmMenu
         lcCCMRpt.pnMenuIndex = 26
         lcCCMRpt.Show()
     End Sub
+    Private Sub mnuExtraChargeMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuExtraChargeMast.ItemClick
+        MainformDisplay()
+        ' This flag is module level and shared with other callers. It is cleared so the menu path
+        ' does not inherit a value left set elsewhere.
+        mbCalledFrombrokslabverify = False
+        frmLanbeDexExtracharge.MdiParent = Me
+        frmLanbeDexExtracharge.Show()
+        mnuExtraChargeMast.Enabled = False
+    End Sub
+
+    Private Sub mnuTerminalBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTerminalBrok.ItemClick
+        MainformDisplay()
+        ' Both shared flags are cleared for the same reason before the plain menu path opens the
+        ' form.
+        mbCalledFromClient = False
+        mbCalledFrombrokslabverify = False
+        frmDisplayTerminalBrok.MdiParent = Me
+        frmDisplayTerminalBrok.Show()
+        mnuTerminalBrok.Enabled = False
+    End Sub
+
+    Private Sub mnuOptWriterBrok_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuOptWriterBrok.ItemClick
+        MainformDisplay()
+        frmDisplayOptionBrok.MdiParent = Me
+        frmDisplayOptionBrok.Show()
+        mnuOptWriterBrok.Enabled = False
+    End Sub
+
 
     Private Sub mnucheckupdates_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucheckupdates.ItemClick
         MainformDisplay()

@@ -67,45 +67,11 @@ Partial Public Class frmMenu
         mnuInOutMaster.Enabled = False
     End Sub
 
-    Private Sub mnuDelBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDelBrok.ItemClick
-        MainformDisplay()
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayDelbrok.MdiParent = Me
-        frmDisplayDelbrok.Show()
-        mnuDelBrok.Enabled = False
-    End Sub
-
-    Private Sub mnuJobBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJobBrok.ItemClick
-        MainformDisplay()
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayJobBrok.MdiParent = Me
-        frmDisplayJobBrok.Show()
-        mnuJobBrok.Enabled = False
-    End Sub
-
-    Private Sub mnuTurnoverBrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTurnoverBrok.ItemClick
-        MainformDisplay()
-        mbCalledFromClient = False
-        mbCalledFrombrokslabverify = False
-        frmDisplayTurnover.MdiParent = Me
-        frmDisplayTurnover.Show()
-        mnuTurnoverBrok.Enabled = False
-    End Sub
-
     Private Sub mnulddefaultfamilysetting_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddefaultfamilysetting.ItemClick
         MainformDisplay()
         frmLdFamilysetting.MdiParent = Me
         frmLdFamilysetting.Show()
         mnulddefaultfamilysetting.Enabled = False
-    End Sub
-
-    Private Sub mnuclscripbrok_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclscripbrok.ItemClick
-        MainformDisplay()
-        frmDisplayClScripBrok.MdiParent = Me
-        frmDisplayClScripBrok.Show()
-        mnuclscripbrok.Enabled = False
     End Sub
 
     Private Sub mnuldBankModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBankModification.ItemClick
@@ -139,13 +105,6 @@ Partial Public Class frmMenu
         frmLDDealermaster.MdiParent = Me
         frmLDDealermaster.Show()
         mnulddealer.Enabled = False
-    End Sub
-
-    Private Sub mnuwatermark_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuwatermark.ItemClick
-        ' MainformDisplay is not called before showing this screen.
-        frmwatermark.MdiParent = Me
-        frmwatermark.Show()
-        mnuwatermark.Enabled = False
     End Sub
 
     Private Sub mnuldzonal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldzonal.ItemClick

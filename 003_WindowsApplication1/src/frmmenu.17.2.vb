@@ -60,6 +60,12 @@ Partial Public Class frmMenu
         ofrm.pnMenuIndex = 56
         ofrm.Show()
     End Sub
+    Private Sub mnuBrokSchemeMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokSchemeMaster.ItemClick
+        frmBrokschemeMaster.MdiParent = Me
+        frmBrokschemeMaster.Show()
+        mnuBrokSchemeMaster.Enabled = False
+    End Sub
+
 
     Private Sub mnuRptSSLMIS_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptSSLMIS.ItemClick
         frmSSLMISReport.MdiParent = Me

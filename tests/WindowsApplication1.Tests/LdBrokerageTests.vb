@@ -27,6 +27,14 @@ Public Class LdBrokerageTests
     <InlineData("mnucarryBrok", "frmDisplayCarrybrok")>
     <InlineData("mnuConScripBrok", "frmDisplayConScripBrok")>
     <InlineData("mnuutisubbrok", "frmUtisubbrokerMast")>
+    <InlineData("mnuExtraChargeMast", "frmLanbeDexExtracharge")>
+    <InlineData("mnuDelBrok", "frmDisplayDelbrok")>
+    <InlineData("mnuJobBrok", "frmDisplayJobBrok")>
+    <InlineData("mnuTurnoverBrok", "frmDisplayTurnover")>
+    <InlineData("mnuBrokSchemeMaster", "frmBrokschemeMaster")>
+    <InlineData("mnuTerminalBrok", "frmDisplayTerminalBrok")>
+    <InlineData("mnuOptWriterBrok", "frmDisplayOptionBrok")>
+    <InlineData("mnuNormalDeviceBrok", "frmNormalDeviceBrok")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
@@ -36,7 +44,7 @@ Public Class LdBrokerageTests
                                  menu.Show()
                                  opened = OpenFromMenu(menu, item)
                                  wasShown = opened.Visible
-                                 opened.Close()
+                                 opened.Dispose()
                                  menu.Hide()
                              End Sub)
         Assert.Equal(screen, opened.GetType().Name)
