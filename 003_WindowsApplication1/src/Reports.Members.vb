@@ -663,12 +663,6 @@ Public Module ReportMembers
     Public SqlRandomKey As String = ""
     Public SqlEncryptionMode As String = ""
     Public gUserID As String = ""
-    ''' <summary>The folder the SSL MIS report saves its spreadsheet to: the program's folder.</summary>
-    Public ReadOnly Property LDcommon As String
-        Get
-            Return Application.StartupPath
-        End Get
-    End Property
     Public NotInheritable Class ConstFiles
         Public Const SSLMIS As String = "SSLMIS_"
     End Class
@@ -1147,6 +1141,12 @@ End Class
 Partial Public Class frmSSLMISReport
     ''' <summary>The database type(s) its readers name (the type System.Data.DbType would take the name).</summary>
     Private DBType As String() = {"ORACLE"}
+    ''' <summary>The folder it saves its spreadsheet to: the program's folder (the class LDCommon would take the name).</summary>
+    Private ReadOnly Property LDcommon As String
+        Get
+            Return Application.StartupPath
+        End Get
+    End Property
 End Class
 
 Partial Public Class frmRptAccountSummary
