@@ -25,6 +25,12 @@ Partial Public Class frmMenu
         mnuPortfolioMaster.Enabled = False
     End Sub
 
+    Private Sub mnuSTCIwmsReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSTCIwmsReport.ItemClick
+        frmSTCIwmsReport.MdiParent = Me
+        frmSTCIwmsReport.Show()
+        mnuSTCIwmsReport.Enabled = False
+    End Sub
+
     Private Sub mnuRptUtiUIDAuth_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUtiUIDAuth.ItemClick
         ' A new frmRptAll is created on each click, so the item is never disabled and several of
         ' these reports can be open side by side.
@@ -60,6 +66,12 @@ Partial Public Class frmMenu
         mnuBrokSchemeMaster.Enabled = False
     End Sub
 
+
+    Private Sub mnuRptSSLMIS_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptSSLMIS.ItemClick
+        frmSSLMISReport.MdiParent = Me
+        frmSSLMISReport.Show()
+        mnuRptSSLMIS.Enabled = False
+    End Sub
 
     Private Sub mnuMyExcel_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuMyExcel.ItemClick
         ' The spreadsheet form is created fresh on every click instead of using a default
