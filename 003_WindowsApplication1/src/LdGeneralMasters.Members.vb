@@ -766,3 +766,149 @@ Partial Public Class FrmLdExchangeCreation
         Public Const CheckOrderPreference As String = "Enter the order preference."
     End Class
 End Class
+
+' The sub-group master's pieces call their start, save and look-up refills under other names; its records, branches
+' and interest accounts come from TORVEDOR's getLDSubgroupmaster (the hidden string table).
+Partial Public Class frmLdSubgroupmaster
+    Private Const APOSTROPHY As String = "'"
+    Private Const Equal As String = "="
+    Private Const SELECTFIRM As String = "CSELECT=Y"
+    Private Const FRMAPOSTROPHYMAS As String = "CFIRMNUMBER="
+    Private Const FRMAPOSTROPHYUCAT As String = "CUSERCATEGORY="
+    Private Const NEW_ID As String = "CUSERACTION="
+    Private Const FirmSavepro As String = "SP_LDSUBGROUPMASTER"
+    Private Const ProcedureFlag As String = ""
+    Private Const SUCCESSCODE As String = "00"
+    Private Const PLSEP As String = "~"
+    Private Const gsDataBase As String = "0"
+    Private Const CryptoMode As String = "0"
+    Private CCMSEEDKEY As Single
+    Private ReadOnly outputParam As String() = {""}
+    Private ReadOnly Property Procedure As String
+        Get
+            Return gstrCCMGlobalSchemaName
+        End Get
+    End Property
+    Private ReadOnly Property UserCategory As String
+        Get
+            Return mCucat
+        End Get
+    End Property
+    Private ReadOnly Property Branch As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property NumberOfRows As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property moLdcommFunc As LDcommonFunctions
+        Get
+            Return mnuBarAutomate.moLdcommFunc
+        End Get
+    End Property
+
+    ' The form's builders, under the name each piece reads them by.
+    Private Sub InitializeForm()
+        mobjLdmasterdetails = New TORVEDOR.clsLdmasterdetails
+        moLdSubgrpmas = mobjLdmasterdetails
+        initSubgroupmasterForm()
+    End Sub
+    Private Sub LoadFirmDetails()
+        btnDisableGrid()
+    End Sub
+    Private Function WriteSubGroupBalPostFile(ByRef pcResult As String) As Boolean
+        Return formSubGrpcode(pcResult)
+    End Function
+    ' Choosing the firms refills the branches; choosing a branch refills its interest accounts.
+    Private Sub leBranch_Enter(ByVal sender As Object, ByVal e As EventArgs)
+        fillBranch()
+    End Sub
+    Private Sub leInterestAc_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs, ByVal pcBranch As String)
+        fillInterestAc(Nothing, pcBranch)
+    End Sub
+    Private Shadows Sub FillFirmDetails(Optional ByRef pChkFirmCombo As DevExpress.XtraEditors.CheckedComboBoxEdit = Nothing, Optional ByVal pDtFirm As DataTable = Nothing)
+        MyBase.FillFirmDetails(pChkFirmCombo, pDtFirm)
+    End Sub
+    Private Function formFirmList() As String
+        Return GetFirmNumber("','")
+    End Function
+    Private Function RetDatasetWithSQL(ByVal pcSql As String, ByVal pcKsinSql As String) As DataTable
+        Return GetDataTable(pcSql, pcKsinSql)
+    End Function
+    Private Function LD_NullCheck(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Private Sub InsertErrorExceptions(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Sub SetBandForGrid(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        SetGridViewDefaults(grv)
+    End Sub
+    Private Sub BindOnDataTableUpdater(Of CtrlInf_o)(ByVal pForm As Object)
+        ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+    End Sub
+    Private Function MsgBoxWithCheckBoxEx(ByVal pcMsg As String, ByVal pcCaption As String, ByVal poButtons As MessageBoxButtons, ByVal poIcon As MessageBoxIcon, ByVal pFrm As DevExpress.XtraEditors.XtraForm) As DialogResult
+        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+    ' The save: the "NAME=value" fields handed to the procedure FirmSavepro names (CRFn_Execute_SQL_Queries).
+    Private Function Ldmasterdetailsinsert(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcSchema As String, ByVal pcConnection As String,
+                                           ByVal pcOutput As String, ByVal pnCalledFrom As Long) As String
+        Return CRFn_Execute_SQL_Queries(pcProcName, paFields, pcSchema, pcConnection, False, pnCalledFrom)
+    End Function
+
+    Private NotInheritable Class Crypto
+        Public Const ASE As String = "ASE"
+    End Class
+    Private NotInheritable Class MenuNames
+        Public NotInheritable Class LDMenu
+            Public NotInheritable Class SetupMenu
+                Public Shared ReadOnly Property mnuldsubgrpmaster As DevExpress.XtraBars.BarButtonItem
+                    Get
+                        Return My.Forms.frmMenu.mnuldsubgrpmaster
+                    End Get
+                End Property
+            End Class
+        End Class
+    End Class
+    Private NotInheritable Class CCMTables
+        Public Const LDSubgroupMaster As String = "ldbo.tblsubgroupmaster"
+    End Class
+    ' The sub-group's columns, which are also the save's field names.
+    Private NotInheritable Class CCMColName
+        Public Const LdSubgrpcode As String = "CSUBGROUPCODE"
+        Public Const Subgroupcode As String = "CSUBGROUPCODE"
+        Public Const SubGroupName As String = "CSUBGROUPNAME"
+        Public Const BranchCode As String = "CBRANCHCODE"
+        Public Const ldsubgrpadd1 As String = "CADDRESS1"
+        Public Const ldsubgrpadd2 As String = "CADDRESS2"
+        Public Const ldsubgrpadd3 As String = "CADDRESS3"
+        Public Const CityName As String = "CCITY"
+        Public Const ldsubgrppin As String = "NPINCODE"
+        Public Const State As String = "CSTATE"
+        Public Const Country As String = "CCOUNTRY"
+        Public Const Firms As String = "CINTERESTAC"
+        Public Const LdInterestAc As String = "CINTERESTAC"
+    End Class
+End Class
+
+Namespace Global.A
+    ' The sub-group master designer's font and its branch and interest account look-ups' columns.
+    Friend Module LdSubgroupDesignerNames
+        Public Const FontName As String = "Tahoma"
+        Public Const CodeField As String = "CODE"
+        Public Const CodeCaption As String = "Code"
+        Public Const BranchNameField As String = "BRANCHNAME"
+        Public Const AccountNameField As String = "ACCOUNTNAME"
+        Public Const AccountNameCaption As String = "Account Name"
+    End Module
+End Namespace
+
+Partial Public Class clsValidate
+    ' A code's key press with no list given: the special characters are refused.
+    Public Function ValidateSpecialChars(ByRef e As System.Windows.Forms.KeyPressEventArgs) As Object
+        Return ValidateSpecialChars(e, "~`!@#$%^&*()+=[]{}|\;:'"",<>/?", True, False)
+    End Function
+End Class

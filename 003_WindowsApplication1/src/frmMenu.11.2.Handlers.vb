@@ -241,22 +241,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnuldsubgrpmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldsubgrpmaster.ItemClick
-        Dim lcmenuname As String = "LdSubgroup"
-        Dim lcformName As String = "LD Subgroup"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            frmLdSubgroupmaster.MdiParent = Me
-            frmLdSubgroupmaster.Show()
-            mnuldsubgrpmaster.Enabled = False
-        End If
-    End Sub
-
     Private Sub mnuexpnsdlmodclpoa_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuexpnsdlmodclpoa.ItemClick
         Dim lcmenuname As String = "NSDLPOASignModify"
         Dim lcformName As String = ""

@@ -39,6 +39,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuldbankmaster", "frmLDBankMaster")>
     <InlineData("mnuexchangecreation", "FrmLdExchangeCreation")>
     <InlineData("mnubooktypesetup", "FrmLdBookTypeSetup")>
+    <InlineData("mnuldsubgrpmaster", "frmLdSubgroupmaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
