@@ -211,10 +211,13 @@ Public Class LdGeneralMastersTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub IntroducerMasterSavesAnIntroducerForItsFirms()
+    <Theory>
+    <InlineData("mnuLDCourier", "Courier")>
+    <InlineData("mnuLDIntroducer", "Introducer")>
+    <InlineData("mnuLdAnalystMast", "Analyst")>
+    Public Sub CourierIntroducerAndAnalystMastersSaveACodeForTheirFirms(menuItem As String, kind As String)
         Dim menu = LoggedInMenu()
-        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuLDIntroducer", Any).GetValue(menu)
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(menuItem, Any).GetValue(menu)
         Try
             Replying("OK", Sub()
                                item.PerformClick()
@@ -224,10 +227,10 @@ Public Class LdGeneralMastersTests
             Click(screen, "Add", "OK")
             Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
             Field(screen, "ctxtCode").Text = "I01"
-            Field(screen, "ctxtName").Text = "Ravi Introducer"
+            Field(screen, "ctxtName").Text = "Ravi " & kind
             Field(screen, "ctxtAdd1").Text = "1 Park Road"
             Field(screen, "ntxtPincode").Text = "400001"
-            Assert.Contains(Click(screen, "Save", "Yes"), Function(m) m = "ZENSATRO - Ld  Introducer Master: Saved Successfully.")
+            Assert.Contains(Click(screen, "Save", "Yes"), Function(m) m.EndsWith(kind & " Master: Saved Successfully."))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
