@@ -33,6 +33,12 @@ Namespace Global
         End Function
     End Class
 
+    Public NotInheritable Class MainConfiguration
+        Public Shared Function GetString(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
+
     Public NotInheritable Class StringStore
         Public Shared Function GetString(ByVal n As Integer) As String
             Return StringTable.GetString(n)

@@ -376,6 +376,17 @@ Public NotInheritable Class CcmMenu
 End Class
 
 Partial Public Class UCMenuBar
+    ' The dealer master reaches its menu item through the menu bar's parent form.
+    Public ReadOnly Property mnuChildMenuItemClick As UCMenuBar
+        Get
+            Return Me
+        End Get
+    End Property
+    Public ReadOnly Property mnuVwParentForm As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
     ' The menu form that holds the screen's menu item, and the builders' connection the screen disposes of.
     Public ReadOnly Property mnuBarParentForm As frmMenu
         Get
@@ -910,5 +921,168 @@ Partial Public Class clsValidate
     ' A code's key press with no list given: the special characters are refused.
     Public Function ValidateSpecialChars(ByRef e As System.Windows.Forms.KeyPressEventArgs) As Object
         Return ValidateSpecialChars(e, "~`!@#$%^&*()+=[]{}|\;:'"",<>/?", True, False)
+    End Function
+End Class
+
+' The dealer master's pieces call their start, check and save under other names (InitializeMyVariables,
+' CheckVaildate, GetFirmInfo); its records, branches, exchanges and products come from getLDDealerMaster
+' (the hidden string table), and its designer takes its font from the hidden table too.
+Partial Public Class frmLDDealermaster
+    ' Whose exchanges and products the grids show: the dealer's own or its firms'.
+    Private Enum enumMasterType
+        DealerMaster
+        FirmMaster
+    End Enum
+    Private Enum LoadMode
+        Blank
+    End Enum
+    Private NotInheritable Class enumMasterTable
+        Public Shared ReadOnly Property DealerMaster As TORVEDOR.clsconnection
+            Get
+                Return gstrPartyCode
+            End Get
+        End Property
+    End Class
+    ' The builder's query numbers: one dealer, the firms' branches, and the dealer's or firms' products and exchanges.
+    Private NotInheritable Class enumQueryType
+        Public Const dmGetOneDealer As Integer = 2
+        Public Const dmgetBranch As Integer = 3
+        Public Const dmRemptoductDetails As Integer = 4
+        Public Const dmRemptoductDetail_Firm As Integer = 5
+        Public Const dmRemExchnageCashdetails As Integer = 6
+        Public Const dmRemExchnageCashdetail_Firm As Integer = 7
+    End Class
+    Private NotInheritable Class LDcommTypeFunctionality
+        Public Const Find As Integer = 2
+    End Class
+    Private NotInheritable Class ModuleDeclare
+        Public Const lefileuser As String = ""
+        Public Shared Function ShowMessage(ByVal pcMsg As String, ByVal pcCaption As String, ByVal poButtons As MessageBoxButtons, ByVal poIcon As MessageBoxIcon, ByVal pFrm As DevExpress.XtraEditors.XtraForm) As DialogResult
+            Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+        End Function
+    End Class
+    ' The save: the "NAME=value" fields handed to the procedure that the first argument names.
+    Private NotInheritable Class ModuleControl
+        Public Shared Function Add_Recordnew(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcConnection As String, ByVal pcProvider As String,
+                                             ByVal pcDp As String, ByVal pnCalledFrom As Long) As String
+            Return CRFn_Execute_SQL_Queries(pcProcName, paFields, gstrCCMGlobalSchemaName, pcConnection, False, pnCalledFrom)
+        End Function
+    End Class
+    Private NotInheritable Class ctccommfun
+        Public Shared Sub FillReportsDropDown(Of CtrlInf_o)(ByVal pForm As Object)
+            ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+        End Sub
+    End Class
+    Private Const TM_CCM_LD_AGENT_DETAIL As String = "SP_LDDEALERMASTER"
+    Private Const AgentCode As String = "CUSERACTION=I"
+    Private Const Sp As String = "CCATEGORY="
+    Private Const SrcCode As String = "CFIRMNUMBER="
+    Private Const AD_CCM_AGENT_DETAIL_ID As String = "CFINANCIALYEAR="
+    Private Const LBLDEALERCODE As String = "Dealer Code"
+    Private Const LBLbranchcode As String = "Branch Code"
+    Private Const DEALERNAME As String = "Dealer Name"
+    Private Const PIN As String = "NPINCODE="
+    Private Const AD_CCM_ADDR_1 As String = "CADDRESS1="
+    Private Const AD_CCM_ADDR_2 As String = "CADDRESS2="
+    Private Const AD_CCM_ADDR_3 As String = "CADDRESS3="
+    Private Const AD_CCM_CITY_CODE As String = "CCITY="
+    Private Const AD_CCM_COUNTRY_CODE As String = "CCOUNTRY="
+    Private Const AD_CCM_STATE_CODE As String = "CSTATE="
+    Private Const AD_CCM_CTCL_CASH As String = "CCTCLCASHCODE="
+    Private Const AD_CCM_CTCL_FO As String = "CCTCLFOCODE="
+    Private Const AD_CCM_CURR_FO As String = "CCURRFOCODE="
+    Private Const AD_CCM_PRODUCT As String = "CPRODUCTS="
+    Private Const AD_CCM_CASH_PROVIDER As String = "CEXCHANGECASH="
+    Private Const AD_CCM_IS_ACTIVE As String = "NDEFAULTDEALER="
+    Private Const AD_CCM_EMAIL As String = "CEMAIL="
+    Private Const AD_CCM_IP_ADDRESS As String = "CIPADDRESS="
+    Private Const AD_CCM_CATEGORY As String = "NCATEGORY="
+    Private Const AD_CCM_MAPPING_CODE As String = "NMAPPINGCODE="
+    Private Const AD_CCM_SHARE As String = "NFSHAREPERCENT="
+    Private Const AD_CCM_SSHARE As String = "NSSHAREPERCENT="
+    Private Const AD_CCM_EMAIL_CC As String = "CEMAILCC="
+    Private Const AD_CCM_EMAIL_BCC As String = "CEMAILBCC="
+    Private Const AD_CCM_MOBILE As String = "CMOBILE="
+    Private Const AD_CCM_IS_INACTIVE As String = "NINACTIVE="
+    Private Const ROWINDICATOR As String = "1"
+    Private Const CucatDealerPrincipal As String = "U"
+    Private Const CuCatDealerExtenal As String = "D"
+    Private Const gUsrId As String = "0"
+    Private Const gDbConnection As String = "0"
+    Private Const gProviderName As String = ""
+    Private ReadOnly Property gConnectionString As String
+        Get
+            Return gcDataString(0)
+        End Get
+    End Property
+    Private ReadOnly Property gDpDetail As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ReadOnly Property gFinYear As String
+        Get
+            Return Now.Year.ToString()
+        End Get
+    End Property
+    Private ReadOnly Property gUsrGrp As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property ucCityStateCountry As LocationTrio
+        Get
+            Return oNewLocationGroup
+        End Get
+    End Property
+
+    ' The builders under the names each piece reads them by; then the screen's own start.
+    Private Sub InitializeDealerMaster()
+        clsldMas = New TORVEDOR.clsLdmasterdetails
+        oLdDealerMst = clsldMas
+        InitializeMyVariables()
+    End Sub
+    Private Sub SetOnLoadProperty()
+        ResetTimeStamp()
+    End Sub
+    Private Function ProcessError() As Boolean
+        Return CheckVaildate()
+    End Function
+    Private Function SaveData(ByRef pcResult As String) As Boolean
+        Return GetFirmInfo(pcResult)
+    End Function
+    Private Function getLDDealerMaster(ByVal poConnection As TORVEDOR.clsconnection, ByVal pnMode As Integer, ByVal pcCode As String, ByVal pcFirm As String,
+                                       ByVal pcBranch As String, ByVal pcKsinSql As String) As String
+        Return oLdDealerMst.getLDDealerMaster(poConnection, pnMode, pcCode, pcFirm, pcBranch, pcKsinSql)
+    End Function
+    Private Function GetNewSelectedFirms() As String
+        Return GetFirmNumber(",")
+    End Function
+    Private Function SetString(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Private Sub ClearDealerControls(ByVal poControl As Control)
+        mnuBarAutomate.moLdcommFunc.LD_ClearControls(Me)
+    End Sub
+    Private Sub LoadProductGrid(ByVal pnMode As LoadMode, ByVal pcCode As String)
+        grconProduct.DataSource = Nothing
+    End Sub
+    Private Sub LoadExchCashGrid(ByVal pnMode As LoadMode, ByVal pcCode As String)
+        grconExchCash.DataSource = Nothing
+    End Sub
+    Private Sub EnableLookUpCategory(ByVal pbEnable As Boolean)
+        Cbocategory.Enabled = pbEnable
+    End Sub
+    Private Sub InitGridView(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        SetGridViewDefaults(grv)
+    End Sub
+    Private Sub SetupRecordError(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Sub frmBtnError(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Function CcmMessageBox(ByVal pcMsg As String, ByVal pcCaption As String, ByVal poButtons As MessageBoxButtons, ByVal poIcon As MessageBoxIcon, ByVal pFrm As DevExpress.XtraEditors.XtraForm) As DialogResult
+        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
     End Function
 End Class

@@ -100,13 +100,6 @@ Partial Public Class frmMenu
         mnuCDSLCharges.Enabled = False
     End Sub
 
-    Private Sub mnulddealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddealer.ItemClick
-        MainformDisplay()
-        frmLDDealermaster.MdiParent = Me
-        frmLDDealermaster.Show()
-        mnulddealer.Enabled = False
-    End Sub
-
     Private Sub mnuldzonal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldzonal.ItemClick
         MainformDisplay()
         frmLDZonalmaster.MdiParent = Me

@@ -373,4 +373,11 @@ Partial Public Class frmMenu
         frmwatermark.Show()
         mnuwatermark.Enabled = False
     End Sub
+    Private Sub mnulddealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddealer.ItemClick
+        MainformDisplay()
+        frmLDDealermaster.MdiParent = Me
+        frmLDDealermaster.Show()
+        mnulddealer.Enabled = False
+    End Sub
+
 End Class
