@@ -95,6 +95,7 @@ Partial Public Class FrmLdInstrumentMaster
         ' at this point.
         WaitForm.Instance("", Me) = True
         InitializeComponent()
+        JoinInstrumentPieces()
     End Sub
 #End Region
 

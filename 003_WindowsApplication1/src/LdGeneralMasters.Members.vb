@@ -1086,3 +1086,221 @@ Partial Public Class frmLDDealermaster
         Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
     End Function
 End Class
+' The instrument master is another program's screen: its pieces read the toolbar, common functions, builders and
+' tooltip that the form makes under other names, call its display and firm fills under other names, and their
+' handlers carry no Handles clause; its records and firms come from getLdInstrumentMaster and getALLFirmnumber
+' (the hidden string table).
+Partial Public Class FrmLdInstrumentMaster
+    Public ReadOnly Property Menu() As DevExpress.XtraBars.BarButtonItem Implements IMenuDetails.Menu
+        Get
+            Return frmMenu.mnuInstrumentMaster
+        End Get
+    End Property
+
+    ' Joins the names the pieces read to the objects the form makes, and the pieces' handlers to their events.
+    Private Sub JoinInstrumentPieces()
+        mbtooles = ldtoolbar
+        l_Tool = ldtoolbar
+        cmn = objdepository
+        l_ComFunctions = objdepository
+        objInstrument = oLdMasterdetails
+        ob_RSrcTypemasterDetails = oLdMasterdetails
+        objInstrumentMaster = oLdMasterdetails
+        cToolTipctr = tooltip
+        AddHandler LDBarManger.ItemClick, AddressOf ToolbarMasters_ItemClick
+        AddHandler dnFillDisplay.ButtonClick, AddressOf dnFillDisplay_ButtonClick
+        AddHandler grVwFirm.FocusedRowChanged, AddressOf grVwFirm_FocusedRowChanged
+        AddHandler grVwFirm.RowCellClick, AddressOf grVwFirm_RowCellClick
+        AddHandler grVwInstrumentDetails.FocusedRowChanged, AddressOf DGLDInstrument_RowEnter
+        AddHandler cTxtInstrumentType.Validating, AddressOf TxtInstrumentType_Validating
+    End Sub
+
+    Private Const mode As String = "0"
+    Private Const UserName As String = "0"
+    Private Const DBName As String = "0"
+    Private Const strInstrumentMaster As String = "SP_LDINSTRUMENTMASTER"
+    Private Const LDExchangeId As Object = Nothing
+    Private strRandomKey As String
+    Private ReadOnly Property mstrFirmNumber As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property mstrConfigPath As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Private ReadOnly Property mstrUserName As String
+        Get
+            Return gcUserPass
+        End Get
+    End Property
+    Private ReadOnly Property mstrPassWord As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ReadOnly Property StrConArr(ByVal pnIndex As Integer) As String
+        Get
+            Return gcDataString(pnIndex)
+        End Get
+    End Property
+
+    ' The pieces' display and fills under the names the others call them by.
+    Private Sub FillCombo(ByVal pcInstrument As String, ByVal pcActive As String)
+        FillDisplay(pcInstrument, pcActive)
+    End Sub
+    Private Sub DisplayData()
+        funInstrumentMasterDisplay()
+    End Sub
+    Private Sub DisplayData(ByVal pcInstrument As String, ByVal pcActive As String)
+        FillDisplay(pcInstrument, pcActive)
+    End Sub
+    Private Sub FillDisplay()
+        funInstrumentMasterDisplay()
+    End Sub
+    Private Sub dnFillDisplay_SelectChanged(ByVal pcInstrument As String, ByVal pcFirm As String)
+        fillFirm(pcInstrument, pcFirm)
+    End Sub
+    Private Sub FillGridDetails(ByVal pcInstrument As String, ByVal pcFirm As String)
+        fillFirm(pcInstrument, pcFirm)
+    End Sub
+    Private Sub LD_ADD()
+        AddInstrumentMaster()
+    End Sub
+    Private Sub LD_Save()
+        SaveEvent()
+    End Sub
+    Private Sub LD_Cancel()
+        CancelEvent()
+    End Sub
+    Private Sub LD_FillDetails()
+        Fillgrid()
+    End Sub
+    Private Sub LD_Delete()
+        Cleargrid()
+    End Sub
+    Private Sub CreateGridColumnMenus()
+        SetGridViewDefaults(grVwInstrumentDetails)
+    End Sub
+    Private Sub ManageHeader()
+        FillFirm()
+    End Sub
+    Private Sub clearData(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal frm As Object, ByVal pbClear As Boolean, ByVal a As Object, ByVal b As Object,
+                          ByVal c As Boolean, ByVal d As Boolean, ByVal e As Boolean)
+        grv.GridControl.DataSource = Nothing
+    End Sub
+    ' The user's right on the menu for the action (generalmodule.Checkrole, by the role's code).
+    Private Function AccessRights(ByVal pcAccess As String, ByVal pcMenuName As String) As Boolean
+        Return Checkrole(pcMenuName & pcAccess)
+    End Function
+    Private Sub ManageException(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Function ExecuteCommand(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcUser As String, ByVal pcPassword As String,
+                                    ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String
+        Return CRFn_Execute_SQL_Queries(pcProcName, paFields, gstrCCMGlobalSchemaName, pcDataString, False, pnCalledFrom)
+    End Function
+
+    Private NotInheritable Class GLOBALVAR
+        Public Const gstrUserID As String = "0"
+        Public Const gstrCenterID As String = ""
+        Public Shared ReadOnly Property gstrCompID As TORVEDOR.clsconnection
+            Get
+                Return gstrPartyCode
+            End Get
+        End Property
+        Public Shared ReadOnly Property gstrUserDomainNR As String()
+            Get
+                Return gcDataString
+            End Get
+        End Property
+        Public Shared Sub ShowErrorMessage(ByVal ex As Exception, ByVal frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+    End Class
+    Private NotInheritable Class SQLGridView
+        Public Shared Function GetAppSrvDataview(ByVal pcSql As String, ByVal poConnection As TORVEDOR.clsconnection, ByVal pcCenter As String, ByVal pcDataString As String,
+                                                 ByRef pcError As String, ByVal pcKsinSql As String) As DataTable
+            Return GetDataTable(pcSql, gcUserId, gcUserPass, pcDataString, pcError, pcKsinSql)
+        End Function
+    End Class
+    Private NotInheritable Class ObjConfi
+        Public Shared Function Fill(ByVal pcSql As String, ByVal pcUser As String, ByVal pcPassword As String, ByVal pcDataString As String,
+                                    ByRef pcError As String, ByVal pcKsinSql As String) As DataTable
+            Return GetDataTable(pcSql, pcUser, pcPassword, pcDataString, pcError, pcKsinSql)
+        End Function
+    End Class
+    Private NotInheritable Class clsMapByName
+        Public Shared Function FillDataTable(ByVal pcSql As String, ByVal pcKsinSql As String, ByVal pcType As String, ByVal pcDataString As String,
+                                             ByVal pnCalledFrom As Long, ByVal pcMode As String) As DataTable
+            Return GetDataTable(pcSql, pcKsinSql)
+        End Function
+    End Class
+    Private NotInheritable Class Db_Connection
+        Public Const CCMCommon As Integer = 0
+    End Class
+    Private NotInheritable Class NSE_Common
+        Public Const Conversion_Type As String = ""
+    End Class
+    ' The toolbar's buttons: LD_ToolBar names each by its caption, which ToolbarMasters_ItemClick compares.
+    Private NotInheritable Class ToolstripNameConstants
+        Public Const Add As String = "Add"
+        Public Const Edit As String = "Edit"
+        Public Const Delete As String = "Delete"
+        Public Const Save As String = "Save"
+        Public Const Search As String = "Find"
+        Public Const [Exit] As String = "Exit"
+        Public Const Cancel As String = "Cancel"
+        Public Const Print As String = "Print"
+        Public Const FillDetails As String = "FillDetails"
+        Public Const BrowseBtn As String = "Browse"
+        Public Const SearchBtn As String = "Find"
+    End Class
+    Private NotInheritable Class CommonFields
+        Public Const cLDInstrument As String = "INSTRUMENT_TYPES"
+        Public Const cLDexpDay As String = "EXPIRY_DAY"
+        Public Const cLDmasterflag As String = "CheckVal"
+    End Class
+    Private NotInheritable Class NSE_Fields
+        Public Const FIRM As String = "FIRM_NUMBER"
+        Public Const NAME As String = "FIRM_NAME"
+    End Class
+    Private NotInheritable Class LDConst
+        Public Const Master As Integer = 1
+        Public Const Browse As Integer = 5
+        Public Const cInstrumentMaster As String = "Instrument Master"
+    End Class
+    Private NotInheritable Class ModeConstants
+        Public NotInheritable Class Add
+            Public Const AddMode As String = "Add"
+        End Class
+        Public NotInheritable Class Edit
+            Public Const EditMode As String = "Edit"
+        End Class
+    End Class
+    Private NotInheritable Class ErrorConstants
+        Public Const InstrumentTypeError As String = "Instrument type should not be empty."
+        Public Const DuplicateInstrumentTypeError As String = "Instrument type already exists."
+    End Class
+    Private NotInheritable Class WarningConstants
+        Public Const ClosingPrompt As String = "Do you want to close the Instrument Master?"
+    End Class
+    Private NotInheritable Class QuestionTitleConstants
+        Public Const Question As String = "Instrument Master"
+    End Class
+    Private NotInheritable Class CommonFile
+        Public Const StrCallModeAdd As String = "I"
+        Public Const StrCallModeEdit As String = "U"
+        Public Const StrCallModeCancel As String = "C"
+        Public Const StrCallModeFillGrid As String = "IsDataLoaded"
+        Public Const strSearch As String = "Find"
+        Public Const strCloseMessage As String = "Do you want to save the changes?"
+        Public Const strWindowMsgCaption As String = "Instrument Master"
+        Public Const Ld_ParaModName As String = "00"
+        Public Const Ld_ParaOption As String = "C="
+        Public Const Ld_ParaSpCode As String = "CUSERACTION="
+    End Class
+End Class
+

@@ -186,13 +186,6 @@ Partial Public Class frmMenu
         mnuDirectClient.Enabled = False
     End Sub
 
-    Private Sub mnuInstrumentMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstrumentMaster.ItemClick
-        MainformDisplay()
-        FrmLdInstrumentMaster.MdiParent = Me
-        FrmLdInstrumentMaster.Show()
-        mnuInstrumentMaster.Enabled = False
-    End Sub
-
     Private Sub mnuCDSLPromotersMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLPromotersMast.ItemClick
         MainformDisplay()
         Dim objCDSLPromotersDefMasters As New frmCDSLPromotersDefMasters(New DpDetail(Depository.CDSL))

@@ -134,4 +134,11 @@ Partial Public Class frmMenu
         mnuLdInvestorGroup.Enabled = False
     End Sub
 
+    Private Sub mnuInstrumentMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstrumentMaster.ItemClick
+        MainformDisplay()
+        FrmLdInstrumentMaster.MdiParent = Me
+        FrmLdInstrumentMaster.Show()
+        mnuInstrumentMaster.Enabled = False
+    End Sub
+
 End Class

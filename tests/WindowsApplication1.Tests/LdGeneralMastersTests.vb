@@ -40,6 +40,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuexchangecreation", "FrmLdExchangeCreation")>
     <InlineData("mnubooktypesetup", "FrmLdBookTypeSetup")>
     <InlineData("mnuldsubgrpmaster", "frmLdSubgroupmaster")>
+    <InlineData("mnuInstrumentMaster", "FrmLdInstrumentMaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
