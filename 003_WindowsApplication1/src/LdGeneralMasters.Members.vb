@@ -358,6 +358,11 @@ Partial Public Class CcmKeyEventArgs
             Return mbClearYes
         End Get
     End Property
+    Public ReadOnly Property IsAddButtonClick As Boolean
+        Get
+            Return mbClearYes
+        End Get
+    End Property
 End Class
 
 Partial Public Class frmLDAccGroupMaster
@@ -376,6 +381,8 @@ Public NotInheritable Class CcmMenu
 End Class
 
 Partial Public Class UCMenuBar
+    ' The automated e-mail master hides the bar's refresh under this name.
+    Public Const mnuAllData As String = MenuCaption.Refresh
     ' The dealer master reaches its menu item through the menu bar's parent form.
     Public ReadOnly Property mnuChildMenuItemClick As UCMenuBar
         Get
@@ -1304,3 +1311,98 @@ Partial Public Class FrmLdInstrumentMaster
     End Class
 End Class
 
+
+' The automated e-mail master's pieces call their start, client fill and save under other names (StartForm,
+' ClientVal, ccm33) and read the builders the form makes (ldMaster) as moMasterDetails; its records and clients
+' come from getLDAutomateEmail (the hidden string table).
+Partial Public Class FrmLdAutomateEmail
+    Private Const mcConType As String = "0"
+    Private Const gConType As String = "0"
+    Private Const gpc As String = ""
+    Private Const mcBlueBottleSplitVal As String = "~"
+    Private Const _pcOprType As String = "OPRTYPE"
+    Private Const _pcEmail As String = "EMAIL"
+    Private Const _pcClientCode As String = "MASTERNO"
+    Private Const CcmClassName As String = ""
+    Private Const CcmFunctionName As String = ""
+    Private ReadOnly Property CcmInterface As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ReadOnly Property goCCMOperations As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property gobjNawadb As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property SysDateTime As String
+        Get
+            Return IO.Path.Combine(IO.Path.GetTempPath(), Now.ToString("yyyyMMddHHmmss") & ".txt")
+        End Get
+    End Property
+    Private ReadOnly Property mnuRpt As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
+    Private NotInheritable Class UserTypeConst
+        Public Const Marketing As String = "MK"
+        Public Const ITSupervisor As String = "IT"
+    End Class
+    Private NotInheritable Class FeeProcessingType
+        Public Const AddNew As String = "A"
+    End Class
+    Private Shadows NotInheritable Class ConnectionType
+        Public Const OraConnect As String = "D"
+    End Class
+
+    Private Sub InitializeForm()
+        moMasterDetails = ldMaster
+        StartForm()
+    End Sub
+    Private Function getLDAutomateEmail(ByVal poConnection As TORVEDOR.clsconnection, ByVal pnMode As Integer, ByVal pcCode As String, ByVal pcFirm As String, ByVal pcKsinSql As String) As String
+        Return moMasterDetails.getLDAutomateEmail(poConnection, pnMode, pcCode, pcFirm, pcKsinSql)
+    End Function
+    ' The client's report rows (the builder's query 4, by client code).
+    Private Function getClientDT(ByVal pcClientCode As String) As String
+        Return getLDAutomateEmail(goCCMOperations, 4, pcClientCode, "", mcConType)
+    End Function
+    Private Function Bind_LDAutomateEmail(ByVal pcSql As String, ByVal pcKsinSql As String) As DataTable
+        Return GetDataTable(pcSql, pcKsinSql)
+    End Function
+    Private Sub FillGridControl(ByVal pcClientCode As String)
+        ClientVal(pcClientCode)
+    End Sub
+    Private Function ClientCheck() As Boolean
+        Return PrimaryValidate()
+    End Function
+    Private Function CCMNullToStr(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Private Sub setBlankFormCtrl(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        grv.GridControl.DataSource = Nothing
+    End Sub
+    Private Sub RegisterFormClosing(Of CtrlInf_o)(ByVal pForm As Object)
+        ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+    End Sub
+    Private Sub logErrorInDb(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    ' The save: the "~NAME%~value" fields handed to the procedure the first argument names.
+    Private Function CallRPC(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcClass As String, ByVal pcFunction As String,
+                             ByVal pcDataString As String, ByVal pnCalledFrom As Long) As Object
+        Return LD_ExecProcedure(pcProcName, paFields, gcUserId, gcUserPass, pcDataString, pnCalledFrom)
+    End Function
+    ' The grid's rows to an Excel file the user picks.
+    Private Sub ccm_SetExcel(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal frm As Form, ByVal pbA As Boolean, ByVal poB As Object, ByVal poC As Object,
+                             ByVal pbD As Boolean, ByVal pbE As Boolean, ByVal pbF As Boolean)
+        Using loDialog As New SaveFileDialog With {.Filter = "Excel (*.xls)|*.xls"}
+            If loDialog.ShowDialog(frm) = DialogResult.OK Then grv.ExportToXls(loDialog.FileName)
+        End Using
+    End Sub
+End Class

@@ -370,4 +370,21 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+    Private Sub mnuLDAutomateEmail_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDAutomateEmail.ItemClick
+        Dim lcmenuname As String = "LdAutomateemail"
+        Dim lcformName As String = "LD Automate Email"
+        Dim lcview As Boolean
+
+        lcview = CheckRole(lcmenuname, lcformName)
+        If lcview = False Then
+            Exit Sub
+        Else
+            Call MainformDisplay()
+            FrmLdAutomateEmail.MdiParent = Me
+            FrmLdAutomateEmail.Show()
+            mnuLDAutomateEmail.Enabled = False
+        End If
+
+    End Sub
+
 End Class

@@ -41,6 +41,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnubooktypesetup", "FrmLdBookTypeSetup")>
     <InlineData("mnuldsubgrpmaster", "frmLdSubgroupmaster")>
     <InlineData("mnuInstrumentMaster", "FrmLdInstrumentMaster")>
+    <InlineData("mnuLDAutomateEmail", "FrmLdAutomateEmail")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
