@@ -184,3 +184,37 @@ CREATE TABLE zensatro.tblccmupdate (
 INSERT INTO zensatro.tblccmupdate (ccompcd, nversionno, coption, cdescription, ctype, ddate) VALUES
 ('0000', 1001, 'Create User', 'Users are made with their roles and menu rights', 'New Change', DATE '2026-12-01'),
 ('0000', 1002, 'Edit Watermark', 'The report watermark is kept in the database', 'New Change', DATE '2026-12-14');
+
+-- frmPledgePreference: each pledgee BO account's preference for the company's DPs (CDSL menu 2: its ndpid,
+-- NSDL menu 3: its cdpid), which the company row gives; add (I), change (U) or delete (D) an account for the
+-- firms listed (comma-separated firm numbers as its firm list gives them, or the DP IDs a shown record gives).
+UPDATE zensatro.tblcompany SET ndpid = 12345678, cdpid = 'IN300000' WHERE nfirmnumber = 1 AND ndpid IS NULL AND cdpid IS NULL;
+CREATE TABLE zensatro.tblpledgeepreference (
+    nfirmnumber numeric,
+    cpledgeeboid varchar(16),
+    cpledgeeboname varchar(200),
+    npreference numeric
+);
+CREATE PROCEDURE zensatro.sp_pledgeepreference(OUT oresult varchar, icuact varchar, inmenuindex numeric,
+    icfirmnumber varchar, icboid varchar, icboname varchar, inpreference numeric)
+LANGUAGE plpgsql AS $$
+DECLARE lcdp text; lnfirm numeric;
+BEGIN
+  IF trim(coalesce(icboid, '')) = '' THEN oresult := '98ERR: BO ID cannot be blank'; RETURN; END IF;
+  IF upper(icuact) IN ('U', 'D') THEN
+    DELETE FROM zensatro.tblpledgeepreference WHERE cpledgeeboid = trim(icboid);
+    IF upper(icuact) = 'D' THEN oresult := '99Record Deleted Successfully'; RETURN; END IF;
+  END IF;
+  FOREACH lcdp IN ARRAY string_to_array(icfirmnumber, ',') LOOP
+    CONTINUE WHEN trim(lcdp) = '';
+    SELECT nfirmnumber INTO lnfirm FROM zensatro.tblcompany
+    WHERE nfirmnumber::text = trim(lcdp) OR trim(CASE WHEN inmenuindex = 2 THEN ndpid::text ELSE cdpid END) = trim(lcdp);
+    IF lnfirm IS NULL THEN oresult := '98ERR: Firm ' || trim(lcdp) || ' does not exist'; RETURN; END IF;
+    IF EXISTS (SELECT 1 FROM zensatro.tblpledgeepreference WHERE nfirmnumber = lnfirm AND cpledgeeboid = trim(icboid)) THEN
+      oresult := '98ERR: BO ID ' || trim(icboid) || ' already exists'; RETURN;
+    END IF;
+    INSERT INTO zensatro.tblpledgeepreference (nfirmnumber, cpledgeeboid, cpledgeeboname, npreference)
+    VALUES (lnfirm, trim(icboid), trim(icboname), inpreference);
+  END LOOP;
+  oresult := '99Record Saved Successfully';
+END $$;

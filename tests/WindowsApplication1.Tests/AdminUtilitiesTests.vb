@@ -440,4 +440,36 @@ Public Class AdminUtilitiesTests
             menu.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub PledgeePreferenceIsAddedListedRefusedAgainAndDeleted()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmPledgePreference)(menu, "mnucdslpledgeemaster")
+            Dim fill = Sub()
+                           LoginTests.Answering(Sub() Toolbar(screen, "Add"))
+                           Dim firm = CType(Member(screen, "ccboFirmnumber"), DevExpress.XtraEditors.CheckedComboBoxEdit)
+                           firm.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem)().Single(Function(i) CStr(i.Value) = "1").Checked = True
+                           firm.RefreshEditValue()
+                           CType(Member(screen, "ctxtBOID"), Control).Text = "1234567800000001"
+                           CType(Member(screen, "ctxtBOName"), Control).Text = "H21 PLEDGEE"
+                           CType(Member(screen, "ntxtPreference"), Control).Text = "1"
+                       End Sub
+            fill()
+            Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            Dim listed = CType(CType(Member(screen, "grconPledgeDetails"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            Assert.Equal("H21 PLEDGEE", listed.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BO ID")) = "1234567800000001")("BO Name"))
+            fill()
+            Assert.Contains("BO ID 1234567800000001 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            ' Save again, its question closed unanswered (Cancel), gives up the add and shows the saved account.
+            LoginTests.Answering(Sub() Toolbar(screen, "Save"))
+            CType(Member(screen, "ctxtBOID"), Control).Text = "1234567800000001"
+            Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Toolbar(screen, "Delete")))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
 End Class
