@@ -218,3 +218,39 @@ BEGIN
   END LOOP;
   oresult := '99Record Saved Successfully';
 END $$;
+
+-- frmSMSSetting: the SMS providers (their link and the captions of its user, password, phone and text fields);
+-- SP_SMSSETTING adds (I), changes (U) or deletes (D) the provider of the id the screen gives.
+CREATE TABLE zensatro.tblsmsprovider (
+    nsmsprovider numeric PRIMARY KEY,
+    csmsproviderlink varchar(500),
+    csmsuseridcaption varchar(100),
+    csmsuserid varchar(100),
+    csmsuserpwdcaption varchar(100),
+    csmsuserpwd varchar(100),
+    cphonenocaption varchar(100),
+    ctextcaption varchar(100),
+    cflashsmscaption varchar(100),
+    cflashsms varchar(100),
+    cmessagesender varchar(100)
+);
+CREATE PROCEDURE zensatro.sp_smssetting(OUT oresult varchar, icuact varchar, insmsprovider numeric,
+    icsmsproviderlink varchar, icsmsuseridcaption varchar, icsmsuserid varchar, icsmsuserpwdcaption varchar,
+    icsmsuserpwd varchar, icphonenocaption varchar, ictextcaption varchar, icflashsmscaption varchar,
+    icflashsms varchar, icmessagesender varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF upper(icuact) = 'D' THEN
+    DELETE FROM zensatro.tblsmsprovider WHERE nsmsprovider = insmsprovider;
+    oresult := '99Record Deleted Successfully'; RETURN;
+  END IF;
+  IF trim(coalesce(icsmsproviderlink, '')) = '' THEN oresult := '98Provider Link cannot be blank'; RETURN; END IF;
+  IF upper(icuact) = 'U' THEN
+    DELETE FROM zensatro.tblsmsprovider WHERE nsmsprovider = insmsprovider;
+  ELSIF EXISTS (SELECT 1 FROM zensatro.tblsmsprovider WHERE nsmsprovider = insmsprovider) THEN
+    oresult := '98Provider ' || insmsprovider || ' already exists'; RETURN;
+  END IF;
+  INSERT INTO zensatro.tblsmsprovider VALUES (insmsprovider, icsmsproviderlink, icsmsuseridcaption, icsmsuserid,
+    icsmsuserpwdcaption, icsmsuserpwd, icphonenocaption, ictextcaption, icflashsmscaption, icflashsms, icmessagesender);
+  oresult := '99Record Saved Successfully';
+END $$;

@@ -10,7 +10,7 @@ Imports Xunit
 ' the parameter's host (ftp://127.0.0.1:2121/), which puts them into the database's import folder; here a
 ' small receiver does that. Needs an X display.
 Public Class AdminUtilitiesTests
-    Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+    Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase
     Private Const ImportFolder As String = "/tmp/ccm/utl_file"
 
     Private Shared Function Member(target As Object, name As String) As Object
@@ -465,6 +465,35 @@ Public Class AdminUtilitiesTests
             LoginTests.Answering(Sub() Toolbar(screen, "Save"))
             CType(Member(screen, "ctxtBOID"), Control).Text = "1234567800000001"
             Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Toolbar(screen, "Delete")))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SmsProviderIsAddedListedChangedAndDeleted()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmSMSSetting)(menu, "mnuSMSSetting")
+            Dim link = CType(Member(screen, "ctxtProviderLink"), Control)
+            Dim listed = Function() CType(CType(Member(screen, "gcSMSProvider"), DevExpress.XtraGrid.GridControl).DataSource, DataView).Table
+            For Each provider In {"http://127.0.0.1/sms1", "http://127.0.0.1/sms2"}
+                LoginTests.Answering(Sub() Toolbar(screen, "Add"))
+                link.Text = provider
+                CType(Member(screen, "ctxtUserCaption"), Control).Text = "user"
+                Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            Next
+            Assert.Equal({"http://127.0.0.1/sms1", "http://127.0.0.1/sms2"}, listed().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ProviderLink"))).ToArray())
+            ' The second, shown after its save, is changed, then deleted.
+            LoginTests.Answering(Sub() Toolbar(screen, "Edit"))
+            link.Text = "http://127.0.0.1/sms3"
+            Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            Assert.Equal("http://127.0.0.1/sms3", listed().Rows(1)("ProviderLink"))
+            Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Toolbar(screen, "Delete")))
+            Assert.Equal(1, listed().Rows.Count)
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
