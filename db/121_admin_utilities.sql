@@ -254,3 +254,22 @@ BEGIN
     icsmsuserpwdcaption, icsmsuserpwd, icphonenocaption, ictextcaption, icflashsmscaption, icflashsms, icmessagesender);
   oresult := '99Record Saved Successfully';
 END $$;
+
+-- frmAutosmsmailsetting, frmSendSMS: the SMS and e-mail types with their message, header, footer and mail texts,
+-- each sent or not (csendsms Y/N); cclientstatus picks a type's template for a client ('0': the default one).
+CREATE TABLE zensatro.tblsmstype (
+    nsmstype numeric,
+    csendsms varchar(1) DEFAULT 'N',
+    csmsdesc varchar(100),
+    clegendvariable varchar(500),
+    cmessageheader varchar(200),
+    csmsmessage varchar(1000),
+    cmessagefooter varchar(200),
+    cemailsubject varchar(200),
+    cemailbody varchar(4000),
+    crejectemailbody varchar(4000),
+    cclientstatus varchar(1)
+);
+INSERT INTO zensatro.tblsmstype (nsmstype, csendsms, csmsdesc, clegendvariable, csmsmessage, cclientstatus) VALUES
+(1, 'N', 'Account Opening', '<CLIENTNAME> <CLIENTCODE>', '', '0'),
+(2, 'N', 'Bank Detail Change', '<CLIENTNAME> <BANKNAME>', '', '0');

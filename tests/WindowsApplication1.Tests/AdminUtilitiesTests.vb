@@ -501,4 +501,26 @@ Public Class AdminUtilitiesTests
             menu.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AutoSmsSettingAsksForTheMessageOfATypeSentThenSavesIt()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmAutosmsmailsetting)(menu, "mnuAutoSMSsetting")
+            Dim types = Function() CType(CType(Member(screen, "grConSMSsetting"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
+            types().Rows(0)("CSENDSMS") = "Y"
+            Assert.Contains("Please Specify Message Body", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            types().Rows(0)("CSMSMESSAGE") = "Welcome <CLIENTNAME>"
+            Assert.Contains("Setting Updated Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
+            Dim saved = types().Select("nsmstype = 1").Single()
+            Assert.Equal({"Y", "Welcome <CLIENTNAME>"}, {saved("CSENDSMS"), saved("CSMSMESSAGE")})
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
 End Class
