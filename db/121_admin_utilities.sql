@@ -273,3 +273,47 @@ CREATE TABLE zensatro.tblsmstype (
 INSERT INTO zensatro.tblsmstype (nsmstype, csendsms, csmsdesc, clegendvariable, csmsmessage, cclientstatus) VALUES
 (1, 'N', 'Account Opening', '<CLIENTNAME> <CLIENTCODE>', '', '0'),
 (2, 'N', 'Bank Detail Change', '<CLIENTNAME> <BANKNAME>', '', '0');
+
+-- frmFormInventory: the blank application forms taken in, one row a form, in batches (nserialno). SP_FORMINWARD
+-- reads the batch's form file (Destroy 0/1, form number, branch, status, used on, remarks) from the import folder:
+-- add (I) refuses a form number already taken in, change (U) sets each form's branch, status and remarks (a form
+-- ticked Destroy becomes DESTROYED), delete (D) removes the batch.
+CREATE TABLE zensatro.tblinventory (
+    nserialno numeric,
+    dentrydate date,
+    naccounttype numeric,
+    cdoctype varchar(100),
+    cformseries varchar(10),
+    cformnumber varchar(30),
+    cbranchcode varchar(20),
+    cformstatus varchar(20),
+    dformusedon date,
+    cremarks varchar(500),
+    cmaker varchar(30)
+);
+CREATE PROCEDURE zensatro.sp_forminward(OUT oresult varchar, icuact varchar, inserialno numeric, identrydate varchar,
+    icinvinwseries varchar, inaccounttype numeric, icdoctype varchar, icmaker varchar, icfilename varchar,
+    icfiledirectory varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[];
+BEGIN
+  IF upper(icuact) = 'D' THEN
+    DELETE FROM zensatro.tblinventory WHERE nserialno = inserialno;
+    oresult := '99Record Deleted Successfully'; RETURN;
+  END IF;
+  FOR r IN SELECT * FROM zensatro.read_import_file((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), icfilename) LOOP
+    IF upper(icuact) = 'U' THEN
+      UPDATE zensatro.tblinventory SET cbranchcode = nullif(trim(r[3]), ''),
+        cformstatus = CASE WHEN trim(r[1]) = '1' THEN 'DESTROYED' ELSE nullif(trim(r[4]), '') END, cremarks = nullif(trim(r[6]), '')
+      WHERE nserialno = inserialno AND cformnumber = trim(r[2]);
+    ELSIF EXISTS (SELECT 1 FROM zensatro.tblinventory WHERE cformseries = icinvinwseries AND cformnumber = trim(r[2])) THEN
+      oresult := '98Form ' || trim(r[2]) || ' already exists'; RETURN;
+    ELSE
+      INSERT INTO zensatro.tblinventory VALUES (inserialno,
+        CASE WHEN identrydate LIKE '%/%' THEN to_date(identrydate, 'DD/MM/YYYY') ELSE to_date(identrydate, 'DD-Mon-YYYY') END,
+        inaccounttype, icdoctype, icinvinwseries, trim(r[2]), nullif(trim(r[3]), ''), nullif(trim(r[4]), ''),
+        to_date(nullif(trim(r[5]), ''), 'DD/MM/YYYY'), nullif(trim(r[6]), ''), icmaker);
+    END IF;
+  END LOOP;
+  oresult := '99Record Saved Successfully';
+END $$;

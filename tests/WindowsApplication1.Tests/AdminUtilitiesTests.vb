@@ -523,4 +523,41 @@ Public Class AdminUtilitiesTests
             menu.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub FormInventoryTakesInABatchOfFormsRefusesThemAgainAndDeletesIt()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmFormInventory)(menu, "mnuforminventory")
+                Dim forms = Function() CType(CType(Member(screen, "grconinventory"), DevExpress.XtraGrid.GridControl).DataSource, DataView).Table
+                Dim fill = Sub()
+                               LoginTests.Answering(Sub() Toolbar(screen, "Add"))
+                               CType(Member(screen, "leactype"), DevExpress.XtraEditors.LookUpEdit).EditValue = 1
+                               CType(Member(screen, "ctxtinvinwseries"), Control).Text = "CS"
+                               CType(Member(screen, "ntxtinvinwformfrom"), Control).Text = "A101"
+                               Dim last = CType(Member(screen, "ntxtinvinwformto"), Control)
+                               last.Text = "A103"
+                               ' Leaving the last form number lists the forms from the first to the last.
+                               LoginTests.Answering(Sub() screen.GetType().GetMethod("ntxtinvinwformto_Validating", Hidden).Invoke(screen, {last, New System.ComponentModel.CancelEventArgs()}))
+                           End Sub
+                fill()
+                Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+                Assert.Contains("INWARD.csv", ftp.Received)
+                Assert.Equal({"A101", "A102", "A103"}, forms().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("FORMNO"))).ToArray())
+                fill()
+                Assert.Contains("Form A101 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
+                ' Save again, its question closed unanswered (Cancel), gives up the add and shows the saved batch.
+                LoginTests.Answering(Sub() Toolbar(screen, "Save"))
+                AnsweringYes(Sub() Toolbar(screen, "Delete"))
+                ' The batch shown again after the delete has no forms.
+                Assert.DoesNotContain("A101", forms().Rows.Cast(Of DataRow).Select(Function(r) r("FORMNO").ToString()))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
 End Class
