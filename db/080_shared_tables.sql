@@ -34,3 +34,11 @@ CREATE TABLE zensatro.tblproduct (
   cfirmnumber varchar(10), nproductcode numeric, cproductdescription varchar(100), cproductcode varchar(10) UNIQUE,
   cproductname varchar(100), dstartdate date, denddate date, capprovedby varchar(50), cremarks varchar(200)
 );
+
+-- The client master's fields by program (LD, CDSL, NSDL): the report screens list their captions and columns, the
+-- mandatory-field screens mark them mandatory (cmandatory Y/N), Set Dummy Fields disables them (cdummyfield Y/N).
+CREATE TABLE zensatro.tblcolumns (
+  coperator varchar(4000), cprogramselected varchar(4000), ccompcd varchar(4000), ctablename varchar(4000),
+  ccolumnname varchar(4000), ccontrolcaption varchar(4000), ccontrolname varchar(100), ccontroltype varchar(10),
+  ncolumnindex numeric, cmandatory varchar(1) DEFAULT 'N', cdummyfield varchar(1) DEFAULT 'N'
+);

@@ -301,7 +301,7 @@ BEGIN
     DELETE FROM zensatro.tblinventory WHERE nserialno = inserialno;
     oresult := '99Record Deleted Successfully'; RETURN;
   END IF;
-  FOR r IN SELECT * FROM zensatro.read_import_file((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), icfilename) LOOP
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledirectory, icfilename) LOOP
     IF upper(icuact) = 'U' THEN
       UPDATE zensatro.tblinventory SET cbranchcode = nullif(trim(r[3]), ''),
         cformstatus = CASE WHEN trim(r[1]) = '1' THEN 'DESTROYED' ELSE nullif(trim(r[4]), '') END, cremarks = nullif(trim(r[6]), '')
@@ -316,4 +316,41 @@ BEGIN
     END IF;
   END LOOP;
   oresult := '99Record Saved Successfully';
+END $$;
+
+-- FrmSetMandatory, frmReset, frmSSLDummydisable: client master fields of each program, marked mandatory or not
+-- (no operator's report columns: the report screens list those of their operator).
+INSERT INTO zensatro.tblcolumns (cprogramselected, ccompcd, ctablename, ccolumnname, ccontrolcaption,
+    ccontrolname, ccontroltype, ncolumnindex) VALUES
+('LD', '0000', 'tblLdClDetails', 'cDealerCode', 'Dealer Code', 'ctxtDealerCode', 'TXT', 5),
+('CDSL', '0000', 'tblCdslClDetails', 'cBoName', 'BO Name', 'ctxtBoName', 'TXT', 5),
+('NSDL', '0000', 'tblNsdlClDetails', 'cClientName', 'NSDL Client Name', 'ctxtClientName', 'TXT', 5);
+
+-- Sp_Resetuser: marks each field of the three files (LD, CDSL, NSDL; caption, Y/N, control type, column index,
+-- program, control name) mandatory or not.
+CREATE PROCEDURE zensatro.sp_resetuser(OUT oresult varchar, icuact varchar, icfilename varchar, icfilename1 varchar,
+    icfilename2 varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[]; lcfile varchar;
+BEGIN
+  FOREACH lcfile IN ARRAY ARRAY[icfilename, icfilename1, icfilename2] LOOP
+    FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, lcfile) LOOP
+      UPDATE zensatro.tblcolumns SET cmandatory = CASE WHEN upper(trim(r[2])) = 'Y' THEN 'Y' ELSE 'N' END
+      WHERE cprogramselected = trim(r[5]) AND ccontroltype = trim(r[3]) AND ncolumnindex::text = trim(r[4]);
+    END LOOP;
+  END LOOP;
+  oresult := '99Mandatory Fields Updated Successfully';
+END $$;
+
+-- sp_setdummydisable: disables (Y) or enables each LD field of the file (Y/N|control type|column index|).
+CREATE PROCEDURE zensatro.sp_setdummydisable(OUT oresult varchar, icuact varchar, icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[];
+BEGIN
+  FOR r IN SELECT string_to_array(array_to_string(l, ','), '|') FROM zensatro.read_import_file(icfiledir, icfilename) AS l LOOP
+    CONTINUE WHEN coalesce(trim(r[3]), '') = '';
+    UPDATE zensatro.tblcolumns SET cdummyfield = CASE WHEN upper(trim(r[1])) = 'Y' THEN 'Y' ELSE 'N' END
+    WHERE cprogramselected = 'LD' AND ccontroltype = trim(r[2]) AND ncolumnindex::text = trim(r[3]);
+  END LOOP;
+  oresult := '99Dummy Fields Updated Successfully';
 END $$;

@@ -560,4 +560,60 @@ Public Class AdminUtilitiesTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub MandatoryFieldsAreSetThenListedAndResetByResetMandatory()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim fields = Function(screen As Form, grid As String) CType(Member(screen, grid), DataTable)
+                Dim link = Sub(screen As Form, name As String) CType(Member(screen, name), DevExpress.XtraEditors.HyperLinkEdit).ShowBrowser()
+                Dim mandatory = Open(Of WindowsApplication1.FrmSetMandatory)(menu, "mnumandatory")
+                LoginTests.Answering(Sub() link(mandatory, "hleRefresh"))
+                For Each grid In {"moLDViewGrid", "moCDSLViewGrid", "moNSDLViewGrid"}
+                    fields(mandatory, grid).Rows(0)("NMANDATORY") = "Y"
+                Next
+                Assert.Contains("Mandatory Fields Updated Successfully", AnsweringYes(Sub() link(mandatory, "hleSave")))
+                ' The two screens lock each other's menu items, and Exit frees them on the program's own menu, so Reset
+                ' Mandatory opens from a new login's menu: it lists the mandatory fields, and the LD one unticked is no
+                ' longer mandatory.
+                mandatory.Dispose()
+                menu.Dispose()
+                menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+                Dim reset = Open(Of WindowsApplication1.frmReset)(menu, "mnuResetDisplay")
+                LoginTests.Answering(Sub() link(reset, "hleRefresh"))
+                Assert.Equal("Dealer Code", fields(reset, "moLDViewGrid").Rows.Cast(Of DataRow).Single()("CCONTROLCAPTION"))
+                fields(reset, "moLDViewGrid").Rows(0)("NMANDATORY") = "N"
+                Assert.Contains("Mandatory Fields Updated Successfully", AnsweringYes(Sub() link(reset, "hleSave")))
+                LoginTests.Answering(Sub() link(reset, "hleRefresh"))
+                Assert.Equal({0, 1, 1}, {"moLDViewGrid", "moCDSLViewGrid", "moNSDLViewGrid"}.Select(Function(g) fields(reset, g).Rows.Count).ToArray())
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SetDummyFieldsDisablesAFieldAndShowsItDisabledAgain()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmSSLDummydisable)(menu, "mnuSetDummyFields")
+                Dim fields = Function() CType(CType(Member(screen, "GrConColumns"), DevExpress.XtraGrid.GridControl).DataSource, DataView).Table
+                LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
+                fields().Select("CCONTROLCAPTION = 'Dealer Code'").Single()("CDUMMYFIELD") = "Y"
+                Assert.Contains("Dummy Fields Updated Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+                LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
+                Assert.Equal("Y", fields().Select("CCONTROLCAPTION = 'Dealer Code'").Single()("CDUMMYFIELD"))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
 End Class
