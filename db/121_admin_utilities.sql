@@ -24,7 +24,8 @@ INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, 
 (4, 'SETRESETMANDATORY', 'Set/Reset Mandatory Fields', 454, 'ADD'),
 (5, 'DISPLAYSETTING', 'Display Settings', 101, 'ADD'),
 (6, 'SETRESETMENU', 'Set Menu Level', 443, 'ADD'),
-(7, 'USERWISEROLESAVE', 'User Wise Role Save', 441, 'ADD');
+(7, 'USERWISEROLESAVE', 'User Wise Role Save', 441, 'ADD'),
+(8, 'FTPTRANSFER', 'FTP Transfer (Check Updates download)', 471, 'ADD');
 
 DO $$
 DECLARE r record;

@@ -43,7 +43,7 @@ Public Class AdminUtilitiesTests
                                    Dim name = AllControls(f).OfType(Of ComboBox)().FirstOrDefault()
                                    If file IsNot Nothing AndAlso name IsNot Nothing Then
                                        name.Text = file
-                                       AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                       AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save").PerformClick()
                                        Continue For
                                    End If
                                    Dim text = f.GetType().GetField("msgbox_text", Hidden)
@@ -83,13 +83,15 @@ Public Class AdminUtilitiesTests
         manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
     End Sub
 
-    ''' <summary>An FTP server on 127.0.0.1:2121 that stores each uploaded file in the import folder.</summary>
+    ''' <summary>An FTP server on 127.0.0.1:2121 (or the port given) that stores each uploaded file in the import
+    ''' folder and sends the files asked for from there.</summary>
     Friend NotInheritable Class FtpReceiver
         Implements IDisposable
-        Private ReadOnly _listener As New TcpListener(IPAddress.Loopback, 2121)
+        Private ReadOnly _listener As TcpListener
         Public ReadOnly Received As New List(Of String)
 
-        Public Sub New()
+        Public Sub New(Optional port As Integer = 2121)
+            _listener = New TcpListener(IPAddress.Loopback, port)
             Directory.CreateDirectory(ImportFolder)
             _listener.Start()
             _listener.BeginAcceptTcpClient(AddressOf Accepted, Nothing)
@@ -130,6 +132,13 @@ Public Class AdminUtilitiesTests
                                 Received.Add(Path.GetFileName(arg))
                             End SyncLock
                             writer.WriteLine("226 stored")
+                        Case "RETR"
+                            writer.WriteLine("150 sending")
+                            Using download = data.AcceptTcpClient(), file = IO.File.OpenRead(Path.Combine(ImportFolder, Path.GetFileName(arg)))
+                                file.CopyTo(download.GetStream())
+                            End Using
+                            data.Stop()
+                            writer.WriteLine("226 sent")
                         Case "QUIT" : writer.WriteLine("221 bye") : Exit Do
                         Case Else : writer.WriteLine("200 ok")
                     End Select
@@ -608,6 +617,40 @@ Public Class AdminUtilitiesTests
                 Assert.Contains("Dummy Fields Updated Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
                 LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
                 Assert.Equal("Y", fields().Select("CCONTROLCAPTION = 'Dealer Code'").Single()("CDUMMYFIELD"))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CheckUpdatesDownloadsTheUpdateOnlyWithTheFtpTransferRole()
+        ' The download asks the FTP host of the parameters (port 21: it names none) for ccmupdate.zip.
+        Using ftp As New FtpReceiver(), host As New FtpReceiver(21)
+            File.WriteAllText(Path.Combine(ImportFolder, "ccmupdate.zip"), "h21 update")
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmCheckUpdates)(menu, "mnucheckupdates")
+                CType(Member(screen, "nchkAgreement"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                Dim download = CType(Member(screen, "cmdDownload"), DevExpress.XtraEditors.SimpleButton)
+                Assert.Contains("FTP Transfer Role not given to user", AnsweringYes(Sub() download.PerformClick()))
+
+                ' Userwise Roles gives CCMADMIN the FTP transfer role.
+                Dim role = Open(Of WindowsApplication1.FrmUserRole)(menu, "mnuuserrole")
+                CType(Member(role, "leUserRole"), DevExpress.XtraEditors.LookUpEdit).EditValue = "FTPTRANSFER"
+                LoginTests.Answering(Sub() Toolbar(role, "Edit"))
+                CType(Member(role, "mouserrole"), DataTable).Select("coperator = 'CCMADMIN'").Single()("NSELECTED") = 1
+                Assert.Contains("Roles Saved Successfully", AnsweringYes(Sub() Toolbar(role, "Save")))
+
+                ' The save dialog offers ccmupdate.zip in the current folder.
+                File.Delete("ccmupdate.zip")
+                Dim shown = AnsweringYes(Sub() download.PerformClick(), "ccmupdate.zip")
+                Dim saved = shown.Single(Function(m) m.StartsWith("File is downloaded To ")).Substring("File is downloaded To ".Length)
+                Assert.Equal("h21 update", File.ReadAllText(saved))
+                File.Delete(saved)
             Finally
                 For Each f In menu.MdiChildren
                     f.Dispose()
