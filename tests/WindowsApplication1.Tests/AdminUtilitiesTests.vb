@@ -659,4 +659,18 @@ Public Class AdminUtilitiesTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DishonorEntryAsksForTheOptionBeforeItRefreshes()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmDishonorEntry)(menu, "mnuDishonorExport")
+            Assert.Equal({"Please select the option and then Refresh"}, AnsweringYes(Sub() CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
 End Class
