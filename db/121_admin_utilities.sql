@@ -355,3 +355,17 @@ BEGIN
   END LOOP;
   oresult := '99Dummy Fields Updated Successfully';
 END $$;
+
+-- frmSendSMS's package PK_SMSDETAIL: SP_SAVEMESSAGE sets each SMS type's message from the screen's file (type,
+-- message; the message may hold commas).
+CREATE SCHEMA pk_smsdetail;
+GRANT USAGE ON SCHEMA pk_smsdetail TO dba;
+CREATE PROCEDURE pk_smsdetail.sp_savemessage(OUT oresult varchar, icuact varchar, icfilename varchar, icfiledirectory varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[];
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledirectory, icfilename) LOOP
+    UPDATE zensatro.tblsmstype SET csmsmessage = array_to_string(r[2:], ',') WHERE nsmstype::text = trim(r[1]);
+  END LOOP;
+  oresult := '99Message Setting Saved Successfully';
+END $$;

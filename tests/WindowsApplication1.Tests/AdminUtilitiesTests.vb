@@ -673,4 +673,29 @@ Public Class AdminUtilitiesTests
             menu.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SendSmsSavesTheMessagesOfItsTypes()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmSendSMS)(menu, "mnuSendSMS")
+                Dim messages = Function() CType(CType(Member(screen, "grConMessage"), DevExpress.XtraGrid.GridControl).DataSource, DataView).Table
+                Dim edit = CType(Member(screen, "chkMessageEdit"), DevExpress.XtraEditors.CheckEdit)
+                ' Unticked, Edit opens the messages; ticked again, it saves them.
+                LoginTests.Answering(Sub() edit.Checked = False)
+                Dim edited = messages()
+                edited.Select("NSMSTYPE = 2").Single()("Message") = "Dear <CLIENTNAME>, your bank is changed, as asked"
+                Assert.Contains("Message Setting Saved Successfully", AnsweringYes(Sub() edit.Checked = True))
+                ' The messages are read again from the database.
+                Assert.NotSame(edited, messages())
+                Assert.Equal("Dear <CLIENTNAME>, your bank is changed, as asked", messages().Select("NSMSTYPE = 2").Single()("Message"))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
 End Class
