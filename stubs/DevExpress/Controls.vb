@@ -66,6 +66,7 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Protected Overrides Sub OnLoad(e As EventArgs)
+            NameUnnamedControls(Controls)
             MyBase.OnLoad(e)
             _loaded = True
         End Sub
@@ -77,6 +78,17 @@ Namespace DevExpress.XtraEditors
         Public Overrides Function ValidateChildren() As Boolean
             Return Validate()
         End Function
+
+        ''' <summary>
+        ''' WinForms gives a control's Name back as "" where a designer set Nothing (a name from the hidden string
+        ''' table); Mono gives back the Nothing, and its Controls.Find fails on it. Such controls get the "" here.
+        ''' </summary>
+        Private Shared Sub NameUnnamedControls(poControls As Control.ControlCollection)
+            For Each loControl As Control In poControls
+                If loControl.Name Is Nothing Then loControl.Name = ""
+                NameUnnamedControls(loControl.Controls)
+            Next
+        End Sub
     End Class
 
     Public Class XtraUserControl

@@ -35,6 +35,9 @@ Public Class LdBrokerageTests
     <InlineData("mnuTerminalBrok", "frmDisplayTerminalBrok")>
     <InlineData("mnuOptWriterBrok", "frmDisplayOptionBrok")>
     <InlineData("mnuNormalDeviceBrok", "frmNormalDeviceBrok")>
+    <InlineData("mnuDeliveryDeviceBrok", "frmDeliveryDeviceBrok")>
+    <InlineData("mnuclscripbrok", "frmDisplayClScripBrok")>
+    <InlineData("mnuldBulkBrokUpdate", "frmLDBulkBrokUpdate")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
