@@ -50,3 +50,97 @@ LANGUAGE plpgsql AS $$
 BEGIN
   oresult := zensatro.save_code_master('tblutisubbrokermast', 'nsubbrokercode', 'csubbrokername', iuact, insubbrokercode, icsubbrokername);
 END $$;
+
+-- The saves the brokerage screens send through a service of their own run as procedures of the name they give
+-- (ExecNamedProcedure, LdBrokerage.Members.vb): the result first, then the caller's fields in the order it sends
+-- them. Each keeps the record it is sent, by firms and brokerage code; a mode D deletes it.
+-- Normal brokerage (ExecuteSchema "ATG_CMBrokerage"): the reply is 99~message.
+CREATE TABLE IF NOT EXISTS zensatro.tblldcmbrokerage (
+    cfirms varchar(200), cyear varchar(10), cmode varchar(10), cbrokcode varchar(20), cbrokname varchar(100), nminbrok varchar(20),
+    cisdefault varchar(10), nmintotalbrok varchar(20), cminapplicability varchar(20), cslabs text, csavedtime varchar(20),
+    nmaxorderbrok varchar(20), ccurrency varchar(10), nfarmonthmini varchar(20), nminorderper varchar(20), nfomaxbrok varchar(20),
+    nmintotalcashbrok varchar(20), nmaxorderbrokleg2 varchar(20), ntotalbrokleg2 varchar(20), nopenbrok varchar(20), nlotwisebrok varchar(20)
+);
+CREATE PROCEDURE zensatro.atg_cmbrokerage(OUT oresult varchar, i1 varchar, i2 varchar, i3 varchar, i4 varchar, i5 varchar, i6 varchar,
+    i7 varchar, i8 varchar, i9 varchar, i10 varchar, i11 varchar, i12 varchar, i13 varchar, i14 varchar, i15 varchar, i16 varchar,
+    i17 varchar, i18 varchar, i19 varchar, i20 varchar, i21 varchar, i22 varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  DELETE FROM zensatro.tblldcmbrokerage WHERE cfirms = i2 AND cbrokcode = i5;
+  IF i4 <> 'D' THEN
+    INSERT INTO zensatro.tblldcmbrokerage VALUES (i2, i3, i4, i5, i6, i7, i8, i9, i10, i11, i12, i13, i14, i15, i16, i17, i18, i19, i20, i21, i22);
+  END IF;
+  oresult := '99~' || CASE WHEN i4 = 'D' THEN 'Record Deleted Successfully' ELSE 'Record Saved Successfully' END;
+END $$;
+
+-- Option writer brokerage (ExecTransaction "OPTIONBROKER_INSERT"): the reply is 99|brokerage code.
+CREATE TABLE IF NOT EXISTS zensatro.tbloptionbroker (
+    cconversationid varchar(50), cfirms varchar(200), cuserid varchar(30), ccucat varchar(10), cbrok varchar(20), cbrokdesc varchar(100),
+    cisdefault varchar(10), nminbrok varchar(20), cslabs text, centityoperation varchar(10), csessionid varchar(50)
+);
+CREATE PROCEDURE zensatro.optionbroker_insert(OUT oresult varchar, i1 varchar, i2 varchar, i3 varchar, i4 varchar, i5 varchar, i6 varchar,
+    i7 varchar, i8 varchar, i9 varchar, i10 varchar, i11 varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  DELETE FROM zensatro.tbloptionbroker WHERE cfirms = i2 AND cbrok = i5;
+  IF i4 <> 'D' THEN
+    INSERT INTO zensatro.tbloptionbroker VALUES (i1, i2, i3, i4, i5, i6, i7, i8, i9, i10, i11);
+  END IF;
+  oresult := '99|' || i5;
+END $$;
+
+-- Turnover brokerage (InitiateCommand "CALL SP_SET_CM_TURNOVERSLAB_TEMP(...)", whose list repeats the call first):
+-- the reply is 99;brokerage code.
+CREATE TABLE IF NOT EXISTS zensatro.tblcmturnoverslab (
+    cfirms varchar(200), cterminalid varchar(30), cmode varchar(10), cbrokcode varchar(20), cbrokname varchar(100), nminbrok varchar(20),
+    cisdefault varchar(10), nfreeintraday varchar(20), nfreedelivery varchar(20), nsubsccharge varchar(20), csubscinterval varchar(30),
+    cturnschtype varchar(30), cturninterval varchar(30), cslabs text, clogmode varchar(10), cuser varchar(30), ncrossbrokapply varchar(20)
+);
+CREATE PROCEDURE zensatro.sp_set_cm_turnoverslab_temp(OUT oresult varchar, i1 varchar, i2 varchar, i3 varchar, i4 varchar, i5 varchar,
+    i6 varchar, i7 varchar, i8 varchar, i9 varchar, i10 varchar, i11 varchar, i12 varchar, i13 varchar, i14 varchar, i15 varchar,
+    i16 varchar, i17 varchar, i18 varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  DELETE FROM zensatro.tblcmturnoverslab WHERE cfirms = i2 AND cbrokcode = i5;
+  IF i4 <> 'D' THEN
+    INSERT INTO zensatro.tblcmturnoverslab VALUES (i2, i3, i4, i5, i6, i7, i8, i9, i10, i11, i12, i13, i14, i15, i16, i17, i18);
+  END IF;
+  oresult := '99;' || i5;
+END $$;
+
+-- Terminal brokerage (LdError "DisplayDesktopTerminalBrok", whose list names the command first; its default comes
+-- as "Isdefault" followed by True or False): the reply is 99|message.
+CREATE TABLE IF NOT EXISTS zensatro.tbldesktopterminalbrok (
+    cfirms varchar(200), cmode varchar(10), ccucat varchar(10), cbrokcode varchar(20), cterminal varchar(30), cisdefault varchar(20),
+    nminbrok varchar(20), ctermdetail text, cnarration varchar(100), cresdb varchar(50), cminapplicable varchar(20), nfarcontractbrok varchar(20)
+);
+CREATE PROCEDURE zensatro.displaydesktopterminalbrok(OUT oresult varchar, i1 varchar, i2 varchar, i3 varchar, i4 varchar, i5 varchar,
+    i6 varchar, i7 varchar, i8 varchar, i9 varchar, i10 varchar, i11 varchar, i12 varchar, i13 varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  DELETE FROM zensatro.tbldesktopterminalbrok WHERE cfirms = i2 AND cbrokcode = i5;
+  IF i4 <> 'D' THEN
+    INSERT INTO zensatro.tbldesktopterminalbrok VALUES (i2, i3, i4, i5, i6, i7, i8, i9, i10, i11, i12, i13);
+  END IF;
+  oresult := '99|' || CASE WHEN i4 = 'D' THEN 'Record Deleted Successfully' ELSE 'Record Saved Successfully' END;
+END $$;
+
+-- Normal device brokerage (SendParamtoGateService "DefineBroker"): the reply is 99|brokerage code.
+CREATE TABLE IF NOT EXISTS zensatro.tbldefinebroker (
+    csecurity varchar(10), cfirms varchar(200), cprovider varchar(10), cmode varchar(10), cbrokcode varchar(20), cdevice varchar(50),
+    cbrokname varchar(100), nmintotalbrok varchar(20), cisdefault varchar(10), nminbrok varchar(20), cminapplicability varchar(20),
+    cslabs text, cprofile varchar(20), caddress varchar(50), nmaxorderbrok varchar(20), nfarcontractbrok varchar(20),
+    nminorderper varchar(20), nfomaxbrok varchar(20), nmintotalcashbrok varchar(20), nmaxorderbrokleg2 varchar(20),
+    nmintotalbrokleg2 varchar(20), nmaxopenposbrok varchar(20), nopenposlotwisebrok varchar(20)
+);
+CREATE PROCEDURE zensatro.definebroker(OUT oresult varchar, i1 varchar, i2 varchar, i3 varchar, i4 varchar, i5 varchar, i6 varchar,
+    i7 varchar, i8 varchar, i9 varchar, i10 varchar, i11 varchar, i12 varchar, i13 varchar, i14 varchar, i15 varchar, i16 varchar,
+    i17 varchar, i18 varchar, i19 varchar, i20 varchar, i21 varchar, i22 varchar, i23 varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  DELETE FROM zensatro.tbldefinebroker WHERE cfirms = i2 AND cbrokcode = i5;
+  IF i4 <> 'D' THEN
+    INSERT INTO zensatro.tbldefinebroker VALUES (i1, i2, i3, i4, i5, i6, i7, i8, i9, i10, i11, i12, i13, i14, i15, i16, i17, i18, i19, i20, i21, i22, i23);
+  END IF;
+  oresult := '99|' || i5;
+END $$;

@@ -48,6 +48,21 @@ Module LdBrokerageMembers
         Return GetDataTable(pcSql)
     End Function
 
+    ''' <summary>
+    ''' The saves the brokerage screens send through a service of their own (brokerage schema, transaction, terminal,
+    ''' data manager, gateway) run as this program's saves do: LD_ExecProcedure with the procedure the caller names, in
+    ''' ZENSATRO (db/116), its result first, then each of the caller's fields in order (the value after a field's
+    ''' "name="). The procedure's result is the reply.
+    ''' </summary>
+    Friend Function ExecNamedProcedure(pcProcedure As String, parFields As ArrayList) As String
+        Dim larParams As New ArrayList From {"oresult¥O¥C¥"}
+        For Each loField As Object In parFields
+            Dim lcField As String = CStr(loField)
+            larParams.Add("i" & larParams.Count & "¥I¥C¥" & lcField.Substring(lcField.IndexOf("="c) + 1))
+        Next
+        Return CStr(LD_ExecProcedure("ZENSATRO." & pcProcedure, larParams, gcUserId, gcUserPass, gcDataString(0), 1))
+    End Function
+
     Friend Sub LD_ErrorNew(ex As Exception, frm As Object)
         CatchOperations(ex, frm)
     End Sub
@@ -410,14 +425,10 @@ Class LdGridRowUpDownHelper
     End Function
 End Class
 
-''' <summary>
-''' The transaction service the option brokerage screen saves through (ExecTransaction with
-''' OPTIONBROKER_INSERT) is another program's server and no part of this one: each call answers that
-''' it is not served.
-''' </summary>
+''' <summary>The transaction service the option brokerage screen saves through (ExecTransaction with OPTIONBROKER_INSERT): the procedure of that name.</summary>
 Class OptionBrokerageService
     Public Function ExecTransaction(pcCommand As String, parParams As ArrayList, pcSession As String, pcConnection As String, pcServer As String, pnMode As Integer) As String
-        Return "98Error: the service " & pcCommand & " is not part of this program"
+        Return ExecNamedProcedure(pcCommand, parParams)
     End Function
 End Class
 Class clsOperationRole
@@ -477,13 +488,10 @@ Class LdApplicationHelpers
     End Function
 End Class
 
-''' <summary>
-''' The service the terminal brokerage screen saves through (LdError with DisplayDesktopTerminalBrok) is
-''' another program's server and no part of this one: each call answers that it is not served.
-''' </summary>
+''' <summary>The service the terminal brokerage screen saves through (LdError with DisplayDesktopTerminalBrok): the procedure of that name.</summary>
 Class TerminalBrokerageService
     Public Function Send(pcCommand As String, parInputs As ArrayList, pcDatabase As String, pcServers As String, pcServer As String, pnMode As Integer) As String
-        Return "98Error: the service " & pcCommand & " is not part of this program"
+        Return ExecNamedProcedure(pcCommand, parInputs)
     End Function
 End Class
 Class clsLdTerminal
@@ -556,14 +564,10 @@ Class clsFirmDetsBL
     End Sub
 End Class
 
-''' <summary>
-''' The data manager the turnover brokerage screen saves its slabs through (InitiateCommand with a
-''' procedure of another program, SP_SET_CM_TURNOVERSLAB_TEMP): no part of this program, so each call
-''' answers that it is not served.
-''' </summary>
+''' <summary>The data manager the turnover brokerage screen saves its slabs through (InitiateCommand with CALL SP_SET_CM_TURNOVERSLAB_TEMP(...)): the procedure it calls.</summary>
 Class TurnoverDataManager
     Public Function InitiateCommand(pcCommand As String, parParams As ArrayList, pcUser As String, pcPrefix As String, pcDatabase As String, pnMode As Long) As String
-        Return "98Error: " & pcCommand.Split("("c)(0).Replace("CALL ", "") & " is not part of this program"
+        Return ExecNamedProcedure(pcCommand.Split("("c)(0).Replace("CALL ", ""), parParams)
     End Function
 End Class
 Class OperationRoleController
@@ -608,13 +612,10 @@ Class ZensaTroFormType
     End Function
 End Class
 
-''' <summary>
-''' The brokerage-schema service the normal brokerage screen saves through (ExecuteSchema) is another
-''' program's server and no part of this one: each call answers that it is not served.
-''' </summary>
+''' <summary>The brokerage-schema service the normal brokerage screen saves through (ExecuteSchema with ATG_CMBrokerage): the procedure of that name.</summary>
 Class BrokerageSchemaClient
     Public Function ExecuteSchema(pcSchema As String, parFields As ArrayList, pcCurrency As String, pcService As String, pcConnection As String, pnMode As Integer) As SchemaResult
-        Return New SchemaResult("98Error: the brokerage service " & pcSchema & " is not part of this program")
+        Return New SchemaResult(ExecNamedProcedure(pcSchema, parFields))
     End Function
 End Class
 
@@ -656,17 +657,15 @@ Class LdPeriodMapping
 End Class
 
 ''' <summary>
-''' The gateway the normal device brokerage screen sends its record and device list through
-''' (SessionClientTcpMaster) is another program's server and no part of this one: each call answers that
-''' it is not served.
+''' The gateway the normal device brokerage screen sends its record through (SendParamtoGateService with
+''' DefineBroker: the procedure of that name) and reads its device list by (PureIpMessageTransmitter: the query).
 ''' </summary>
 Class DeviceGatewayClient
     Public Function SendParamtoGateService(pcCommand As String, parParams As ArrayList, pcAddress As String, pnPort As Integer, pcWeb As String, pnMode As Long) As String
-        Return "98Error: the gateway service " & pcCommand & " is not part of this program"
+        Return ExecNamedProcedure(pcCommand, parParams)
     End Function
     Public Function PureIpMessageTransmitter(pcMessage As String, pcAddress As String, pnPort As Integer, pcWeb As String, ByRef pcError As String, pbAsync As Boolean) As DataTable
-        pcError = "The gateway service is not part of this program"
-        Return New DataTable()
+        Return LD_DataTable(pcMessage, gcUserId, gcUserPass, gcDataString(0), pcError)
     End Function
 End Class
 

@@ -80,6 +80,15 @@ Public Class LdBrokerageTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>The toolbar of a screen of the L&D base: its own LDBarManager, or its menu bar's (mnuBarAutomate).</summary>
+    Private Shared Function Toolbar(screen As Form) As DevExpress.XtraBars.BarManager
+        Dim any = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+        Dim own = screen.GetType().GetProperty("LDBarManager", any)
+        If own IsNot Nothing Then Return CType(own.GetValue(screen), DevExpress.XtraBars.BarManager)
+        Dim holder = screen.GetType().GetProperty("mnuBarAutomate", any).GetValue(screen)
+        Return CType(holder.GetType().GetProperty("brMainMenu", any).GetValue(holder), DevExpress.XtraBars.BarManager)
+    End Function
+
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
         Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
@@ -120,6 +129,42 @@ Public Class LdBrokerageTests
             name.Text = "SOUTHDESK"
             AnsweringYes(Sub() Click(manager, "Delete"))
             Assert.DoesNotContain("SOUTHDESK", names())
+        Finally
+            screen.Dispose()
+            menu.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The first value the query gives, read as the program reads its tables (ModDataCall.LD_DataTable).</summary>
+    Private Shared Function Scalar(sql As String) As Object
+        Dim g = Program.GetType("WindowsApplication1.generalmodule")
+        Dim args As Object() = {sql, g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), ""}
+        Dim table = CType(Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(Nothing, args), DataTable)
+        Return If(table.Rows.Count = 0, Nothing, table.Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub NormalDeviceBrokerageIsSavedThroughItsProcedure()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        LoginTests.Answering(Sub()
+                                 menu.Show()
+                                 screen = OpenFromMenu(menu, "mnuNormalDeviceBrok")
+                             End Sub)
+        Dim manager = Toolbar(screen)
+        Try
+            ' The device list, the code check and the display after the save ask TORVEDOR's hidden queries, whose
+            ' errors are closed as the user does.
+            AnsweringYes(Sub()
+                             Click(manager, "Add")
+                             Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1"
+                             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokCode").Text = "DB1"
+                             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokName").Text = "DEVICE ONE"
+                             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "dtxtminbrok").Text = "5"
+                             Click(manager, "Save")
+                         End Sub)
+            Assert.Equal("DEVICE ONE", Scalar("SELECT cbrokname FROM zensatro.tbldefinebroker WHERE cbrokcode = 'DB1'"))
         Finally
             screen.Dispose()
             menu.Dispose()
