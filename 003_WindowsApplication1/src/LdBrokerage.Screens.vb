@@ -64,6 +64,22 @@ Partial Public Class frmDisplayConScripBrok
     Private Sub delConScripBrok()
         mCucat = "D"
     End Sub
+
+    ''' <summary>On loading, the slab grid takes the program's grid settings.</summary>
+    Private Sub frmDisplayConScripBrok_Load(sender As Object, e As EventArgs) Handles Me.Load
+        SetGridFeatures_Base(grVwConScripbrokslab)
+    End Sub
+
+    ''' <summary>F1 opens the brokerage screens' common help topic.</summary>
+    Private Sub frmDisplayConScripBrok_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F1 Then Help.ShowHelp(Me, Application.StartupPath & "\LDCCM.chm", HelpNavigator.TopicId, "120601")
+    End Sub
+
+    ''' <summary>On closing, the screen lets its query builders and command helper go.</summary>
+    Private Sub frmDisplayConScripBrok_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        objclsLdmasterDetails = Nothing
+        clsexecute = Nothing
+    End Sub
 End Class
 
 Partial Public Class frmLanbeDexExtracharge
@@ -169,6 +185,25 @@ Partial Public Class frmDeliveryDeviceBrok
     Private Function CommonSave(ByRef pcResult As String) As Boolean
         Return CheckCodeExist(Nothing)
     End Function
+
+    ''' <summary>On loading, the slab grid shows the slabs of the record shown (none before the first).</summary>
+    Private Sub frmDeliveryDeviceBrok_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Try
+            FillDeliveryDeviceBrokslab(If(ctxtBrokCode.Text.Trim = String.Empty, Nothing, ctxtBrokCode.Text.Trim))
+        Catch ex As Exception
+            CommonError(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>F1 opens the delivery brokerage help topic, as the delivery brokerage screen does.</summary>
+    Private Sub frmDeliveryDeviceBrok_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F1 Then Help.ShowHelp(Me, Application.StartupPath & "\Help.chm", HelpNavigator.TopicId, "Form_del_brok.htm")
+    End Sub
+
+    ''' <summary>On closing, the screen lets its data helper go.</summary>
+    Private Sub frmDeliveryDeviceBrok_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        moLdDAHndlr = Nothing
+    End Sub
 End Class
 
 Partial Public Class frmDisplayDelbrok
@@ -1558,4 +1593,9 @@ Partial Public Class frmDisplayClScripBrok
     Private Function SaveOrUpdateDeatilMaster(ByRef pcResult As String) As Boolean
         Return Validate_Save()
     End Function
+
+    ''' <summary>On closing, the screen lets its query builders go.</summary>
+    Private Sub frmDisplayClScripBrok_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        objclLdmasterdetails = Nothing
+    End Sub
 End Class
