@@ -144,3 +144,57 @@ BEGIN
   END IF;
   oresult := '99|' || i5;
 END $$;
+
+-- Product Scheme Master's save and delete (sp_Productschememasterccm, frmProductSchemeMaster): the scheme and its
+-- selected platforms, DP schemes, charges, e-mail and SMS plans, each list as rows ending in "|" of fields ending
+-- in "~" (fillgrvwdetails). The reply is 99 and the message, or 98Error and the message.
+CREATE PROCEDURE zensatro.sp_productschememasterccm(OUT oresult varchar, icuseraction varchar, infinancialyear numeric,
+    icproductcode varchar, icproductname varchar, invalidityperiod numeric, idfromdate varchar, idenddate varchar,
+    insubscriptionamt numeric, icaccounttype varchar, icfirmtype varchar, inreversal numeric, insendtomargschedule numeric,
+    icplatformfile varchar, icdpschemefile varchar, icchargesfile varchar, icemailfile varchar, icsmsfile varchar)
+LANGUAGE plpgsql AS $$
+DECLARE r text; f text[];
+BEGIN
+  IF icuseraction = 'I' AND EXISTS (SELECT 1 FROM zensatro.tblproductscheme WHERE cproductcode = icproductcode) THEN
+    oresult := '98Error' || 'Product Code ' || icproductcode || ' already exists';
+    RETURN;
+  END IF;
+  DELETE FROM zensatro.tblproductscheme WHERE cproductcode = icproductcode;
+  DELETE FROM zensatro.tblproductplatform WHERE cproductcode = icproductcode;
+  DELETE FROM zensatro.tblproductdp WHERE cproductcode = icproductcode;
+  DELETE FROM zensatro.tblproductcharge WHERE cproductcode = icproductcode;
+  DELETE FROM zensatro.tblproductemail WHERE cproductcode = icproductcode;
+  DELETE FROM zensatro.tblproductsms WHERE cproductcode = icproductcode;
+  IF icuseraction = 'D' THEN
+    oresult := '99Record Deleted Successfully';
+    RETURN;
+  END IF;
+  INSERT INTO zensatro.tblproductscheme VALUES (icproductcode, icproductname, invalidityperiod, to_date(idfromdate, 'DD-Mon-YYYY'),
+    to_date(idenddate, 'DD-Mon-YYYY'), insubscriptionamt, icaccounttype, icfirmtype, inreversal, insendtomargschedule);
+  FOREACH r IN ARRAY string_to_array(coalesce(icplatformfile, ''), '|') LOOP
+    CONTINUE WHEN r = '';
+    f := string_to_array(r, '~');
+    INSERT INTO zensatro.tblproductplatform VALUES (icproductcode, (f[1] IN ('1', 'True'))::int, f[2], f[3], nullif(f[4], '')::numeric);
+  END LOOP;
+  FOREACH r IN ARRAY string_to_array(coalesce(icdpschemefile, ''), '|') LOOP
+    CONTINUE WHEN r = '';
+    f := string_to_array(r, '~');
+    INSERT INTO zensatro.tblproductdp VALUES (icproductcode, (f[1] IN ('1', 'True'))::int, f[2], f[3], nullif(f[4], '')::numeric);
+  END LOOP;
+  FOREACH r IN ARRAY string_to_array(coalesce(icchargesfile, ''), '|') LOOP
+    CONTINUE WHEN r = '';
+    f := string_to_array(r, '~');
+    INSERT INTO zensatro.tblproductcharge VALUES (icproductcode, (f[1] IN ('1', 'True'))::int, f[2], f[3], f[4], nullif(f[5], '')::numeric, (f[6] IN ('1', 'True'))::int);
+  END LOOP;
+  FOREACH r IN ARRAY string_to_array(coalesce(icemailfile, ''), '|') LOOP
+    CONTINUE WHEN r = '';
+    f := string_to_array(r, '~');
+    INSERT INTO zensatro.tblproductemail VALUES (icproductcode, (f[1] IN ('1', 'True'))::int, f[2], nullif(f[3], '')::numeric, nullif(f[4], '')::numeric, (f[5] IN ('1', 'True'))::int);
+  END LOOP;
+  FOREACH r IN ARRAY string_to_array(coalesce(icsmsfile, ''), '|') LOOP
+    CONTINUE WHEN r = '';
+    f := string_to_array(r, '~');
+    INSERT INTO zensatro.tblproductsms VALUES (icproductcode, (f[1] IN ('1', 'True'))::int, f[2], nullif(f[3], '')::numeric, nullif(f[4], '')::numeric, (f[5] IN ('1', 'True'))::int);
+  END LOOP;
+  oresult := '99' || CASE WHEN icuseraction = 'U' THEN 'Record Updated Successfully' ELSE 'Record Saved Successfully' END;
+END $$;

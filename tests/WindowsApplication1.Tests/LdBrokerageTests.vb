@@ -170,4 +170,46 @@ Public Class LdBrokerageTests
             menu.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ProductSchemeIsAddedWithItsPlatformsModifiedAndDeleted()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        LoginTests.Answering(Sub()
+                                 menu.Show()
+                                 screen = OpenFromMenu(menu, "mnuProductschememaster")
+                             End Sub)
+        Dim manager = Field(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
+        Try
+            Click(manager, "Add")
+            Assert.Equal({"Please Enter Product Code"}, AnsweringYes(Sub() Click(manager, "Save")))
+            Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductCode").Text = "GOLD1"
+            Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductName").Text = "GOLD PLAN"
+            Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtValidityPeriod").Text = "12"
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lefirmType").EditValue = "EQUITY"
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAccountType").EditValue = "ONLINE"
+            Dim platforms = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwTradePlatform")
+            For Each row In {0, 1}
+                platforms.SetRowCellValue(row, "NSELECT", "1")
+                platforms.SetRowCellValue(row, "CACCOUNTTYPE", "ONLINE")
+                platforms.SetRowCellValue(row, "NCHARGEAMOUNT", 10 * (row + 1))
+            Next
+            Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Click(manager, "Save")))
+            Assert.Equal("GOLD PLAN", Scalar("SELECT cproductname FROM zensatro.tblproductscheme WHERE cproductcode = 'GOLD1'"))
+            Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblproductplatform WHERE cproductcode = 'GOLD1' AND nselect = 1"))
+            ' The navigator shows the saved scheme again; Edit changes its name.
+            Assert.Equal("GOLD1", Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductCode").Text)
+            Click(manager, "Edit")
+            Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductName").Text = "GOLD PLAN TWO"
+            Assert.Contains("Record Updated Successfully", AnsweringYes(Sub() Click(manager, "Save")))
+            Assert.Equal("GOLD PLAN TWO", Scalar("SELECT cproductname FROM zensatro.tblproductscheme WHERE cproductcode = 'GOLD1'"))
+
+            Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Click(manager, "Delete")))
+            Assert.Null(Scalar("SELECT cproductname FROM zensatro.tblproductscheme WHERE cproductcode = 'GOLD1'"))
+        Finally
+            screen.Dispose()
+            menu.Dispose()
+        End Try
+    End Sub
 End Class
