@@ -198,3 +198,40 @@ BEGIN
   END LOOP;
   oresult := '99' || CASE WHEN icuseraction = 'U' THEN 'Record Updated Successfully' ELSE 'Record Saved Successfully' END;
 END $$;
+
+-- Carry Forward Brokerage's slabs (TBLCARRYFWDBROKDETAIL@CMLDLINK, whose rows the screen keeps by their ROWID) and
+-- its save (PK_BROKERAGEMASTER.sp_carrybrokmaster, the package a schema): the code for each selected firm ("~" or
+-- ","), its slabs as rows ending in "|" of fields ending in "~" (GetBrokerageDetail). The reply is 99~message, or
+-- the ORA-20001 message the screen looks for.
+CREATE TABLE IF NOT EXISTS zensatro.tblcarryfwdbrokdetail (
+    cfirmnumber varchar(10), cbrokcode varchar(20), nstartrs numeric, nendrs numeric, nbrokrate numeric, cbrokrs varchar(5), rowid serial
+);
+CREATE SCHEMA IF NOT EXISTS pk_brokeragemaster;
+GRANT USAGE ON SCHEMA pk_brokeragemaster TO dba;
+CREATE PROCEDURE pk_brokeragemaster.sp_carrybrokmaster(OUT oresult varchar, icfirmnumber varchar, icfinancialyear varchar,
+    icuseraction varchar, icbrokcode varchar, icbrokname varchar, icbrokdefault varchar, incontractbrok numeric, icbrokdetail varchar,
+    icbrokslabcheckermaker varchar, icuser varchar)
+LANGUAGE plpgsql AS $$
+DECLARE firms text[] := array_remove(regexp_split_to_array(btrim(icfirmnumber), '\s*[~,]\s*'), ''); firm text; r text; f text[];
+BEGIN
+  IF icuseraction = 'I' AND EXISTS (SELECT 1 FROM zensatro.tblcarryfwdbrokmaster WHERE cbrokcode = icbrokcode AND cfirmnumber = ANY (firms)) THEN
+    oresult := '98ORA-20001:Brokerage Code ' || icbrokcode || ' already exists';
+    RETURN;
+  END IF;
+  FOREACH firm IN ARRAY firms LOOP
+    DELETE FROM zensatro.tblcarryfwdbrokmaster WHERE cfirmnumber = firm AND cbrokcode = icbrokcode;
+    DELETE FROM zensatro.tblcarryfwdbrokdetail WHERE cfirmnumber = firm AND cbrokcode = icbrokcode;
+    CONTINUE WHEN icuseraction = 'D';
+    IF icbrokdefault = 'Y' THEN
+      UPDATE zensatro.tblcarryfwdbrokmaster SET cbrokdefault = 'N' WHERE cfirmnumber = firm;
+    END IF;
+    INSERT INTO zensatro.tblcarryfwdbrokmaster VALUES (firm, icbrokcode, icbrokname, incontractbrok, icbrokdefault);
+    FOREACH r IN ARRAY string_to_array(coalesce(icbrokdetail, ''), '|') LOOP
+      CONTINUE WHEN r = '';
+      f := string_to_array(r, '~');
+      INSERT INTO zensatro.tblcarryfwdbrokdetail (cfirmnumber, cbrokcode, nstartrs, nendrs, nbrokrate, cbrokrs)
+        VALUES (firm, icbrokcode, nullif(f[1], '')::numeric, nullif(f[2], '')::numeric, nullif(f[3], '')::numeric, f[4]);
+    END LOOP;
+  END LOOP;
+  oresult := '99~' || CASE icuseraction WHEN 'D' THEN 'Record Deleted Successfully' WHEN 'U' THEN 'Record Updated Successfully' ELSE 'Record Saved Successfully' END;
+END $$;

@@ -212,4 +212,48 @@ Public Class LdBrokerageTests
             menu.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CarryForwardBrokerageIsAddedForTwoFirmsModifiedAndDeleted()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        LoginTests.Answering(Sub()
+                                 menu.Show()
+                                 screen = OpenFromMenu(menu, "mnucarryBrok")
+                             End Sub)
+        Dim manager = Toolbar(screen)
+        Dim name = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokDesc")
+        Try
+            Dim shown = AnsweringYes(Sub()
+                                         Click(manager, "Add")
+                                         Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokCode").Text = "CF1"
+                                         name.Text = "CARRY ONE"
+                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "dtxtMinBrok").Text = "5"
+                                         Dim slabs = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCarrybrokslab")
+                                         slabs.SetRowCellValue(0, "NENDRS", 99999)
+                                         slabs.SetRowCellValue(0, "NBROKRATE", 0.5)
+                                         Click(manager, "Save")
+                                     End Sub)
+            Assert.Contains("Record Saved Successfully", shown)
+            Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblcarryfwdbrokdetail WHERE cbrokcode = 'CF1' AND nendrs = 99999"))
+            Assert.Equal("CARRY ONE", name.Text)
+
+            shown = AnsweringYes(Sub()
+                                     Click(manager, "Edit")
+                                     name.Text = "CARRY TWO"
+                                     Click(manager, "Save")
+                                 End Sub)
+            Assert.Contains("Record Updated Successfully", shown)
+            Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblcarryfwdbrokmaster WHERE cbrokcode = 'CF1' AND cbrokname = 'CARRY TWO'"))
+
+            shown = AnsweringYes(Sub() Click(manager, "Delete"))
+            Assert.Contains("Record Deleted Successfully", shown)
+            Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblcarryfwdbrokmaster WHERE cbrokcode = 'CF1'"))
+        Finally
+            screen.Dispose()
+            menu.Dispose()
+        End Try
+    End Sub
 End Class
