@@ -26,20 +26,6 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub mnuexchangecreation_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuexchangecreation.ItemClick
-        Call MainformDisplay()
-        FrmLdExchangeCreation.MdiParent = Me
-        FrmLdExchangeCreation.Show()
-        mnuexchangecreation.Enabled = False
-    End Sub
-
-    Private Sub mnubooktypesetup_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubooktypesetup.ItemClick
-        Call MainformDisplay()
-        FrmLdBookTypeSetup.MdiParent = Me
-        FrmLdBookTypeSetup.Show()
-        mnubooktypesetup.Enabled = False
-    End Sub
-
     Private Sub mnuIMPKRA_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIMPKRA.ItemClick
         Dim lcmenuname As String = "ImportKraResponce"
         Dim lcformName As String = ""
@@ -252,22 +238,6 @@ Partial Public Class frmMenu
             frmexpdata.pcImpExpOption = "Export POA"
             frmexpdata.Show()
             mnuPOAExport.Enabled = False
-        End If
-    End Sub
-
-    Private Sub mnuldsubgrpmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldsubgrpmaster.ItemClick
-        Dim lcmenuname As String = "LdSubgroup"
-        Dim lcformName As String = "LD Subgroup"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            frmLdSubgroupmaster.MdiParent = Me
-            frmLdSubgroupmaster.Show()
-            mnuldsubgrpmaster.Enabled = False
         End If
     End Sub
 
