@@ -259,3 +259,42 @@ CREATE TABLE IF NOT EXISTS zensatro.tblfiixls (
 CREATE TABLE IF NOT EXISTS zensatro.tblfiilookup (
     cselection varchar(100), ccashfieldvalue varchar(200), ccashgroup varchar(200), cfofieldvalue varchar(200), cfogroup varchar(200)
 );
+
+-- The city, state and country look-ups of LocationTrio (the employer master's address): in its L&D form it names
+-- the state and country after its text boxes (mctxtState, mctxtCountry), so those columns give the same names. No
+-- rows: its city look-up reads the column mctxtCity, which its city query does not select.
+CREATE TABLE IF NOT EXISTS zensatro.ld_city_master (
+    ctps_city_name varchar(50), ctps_state_name varchar(50), ctps_cnty_name varchar(50),
+    mctxtstate varchar(50) GENERATED ALWAYS AS (ctps_state_name) STORED,
+    mctxtcountry varchar(50) GENERATED ALWAYS AS (ctps_cnty_name) STORED
+);
+CREATE TABLE IF NOT EXISTS zensatro.ld_reason_master (ctrs_reason_dp varchar(100));
+
+-- Employer Master: each firm's employers; its save and delete send the key column's name, the firms, the year, the
+-- employer's fields and the toolbar's mode by position.
+CREATE TABLE IF NOT EXISTS zensatro.ldemployermaster (
+    firmcode varchar(10), employercode varchar(20), employername varchar(100), address1 varchar(100), address2 varchar(100),
+    address3 varchar(100), city varchar(50), pincode varchar(10), country varchar(50), state varchar(50), telno varchar(20),
+    mobno varchar(20), email varchar(100), panno varchar(10), approvalrequired varchar(3), financialyear varchar(4)
+);
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldemployermaster(OUT oresult varchar, IN ip1 varchar, IN ip2 varchar, IN ip3 varchar,
+    IN ip4 varchar, IN ip5 varchar, IN ip6 varchar, IN ip7 varchar, IN ip8 varchar, IN ip9 varchar, IN ip10 varchar, IN ip11 varchar,
+    IN ip12 varchar, IN ip13 varchar, IN ip14 varchar, IN ip15 varchar, IN ip16 varchar, IN ip17 varchar, IN ip18 varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF ip15 = 'I' THEN
+    INSERT INTO zensatro.ldemployermaster
+      SELECT f, upper(trim(ip4)), ip5, ip6, ip7, ip8, ip9, ip10, ip11, ip12, ip13, ip14, ip16, ip17, ip18, ip3 FROM zensatro.ld_firmlist(ip2) f;
+    oresult := '99Employer Saved';
+  ELSIF ip15 = 'U' THEN
+    UPDATE zensatro.ldemployermaster SET employername = ip5, address1 = ip6, address2 = ip7, address3 = ip8, city = ip9, pincode = ip10,
+           country = ip11, state = ip12, telno = ip13, mobno = ip14, email = ip16, panno = ip17, approvalrequired = ip18
+     WHERE employercode = upper(trim(ip4)) AND firmcode IN (SELECT zensatro.ld_firmlist(ip2));
+    oresult := '99Employer Updated';
+  ELSIF ip15 = 'D' THEN
+    DELETE FROM zensatro.ldemployermaster WHERE employercode = upper(trim(ip4)) AND firmcode IN (SELECT zensatro.ld_firmlist(ip2));
+    oresult := '99Employer Deleted';
+  ELSE
+    oresult := 'Unknown action ' || coalesce(ip15, '');
+  END IF;
+END $$;

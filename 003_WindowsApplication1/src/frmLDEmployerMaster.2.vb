@@ -16,7 +16,7 @@ Partial Public Class FrmLDEmployerMaster
     Inherits FrmLdBase
     Implements IZensatroOperation, IOperationRole
 
-    Public Sub DisplayRecord(Optional Lnstr As Integer = 0, Optional pFirmNo As String = Nothing) Implements IZensatroOperation.DisplayRecord
+    Public Sub DisplayRecord(Optional Lnstr As Integer = 0, Optional pFirmNo As String = Nothing)
         ' Lnstr indexes moDataTable, so an empty table leaves the form as it is.
         If moDataTable.Rows.Count = 0 Then
             Exit Sub
@@ -221,10 +221,10 @@ Partial Public Class FrmLDEmployerMaster
         lcRes = gocoMethods.GetValFromTab("LDEmployerMaster", Sql_Param_Coll, goDbConn, gcDbUser, gaDbInfo(0), 1)
 
         Temp = Split(lcRes, "|")
-        ' Any text in the first two characters is shown as a message and counts as failure.
+        ' Any text before "|" is shown as a message and counts as failure.
         ' Otherwise the value after "|" is handed back in Down, for example "|ABC" gives Down =
-        ' "ABC". A result shorter than 2 characters throws here.
-        If lcRes.Substring(0, 2) <> "" Then
+        ' "ABC".
+        If Temp(0) <> "" Then
             Dim lcRetVal As DialogResult
             lcRetVal = MessageDisplay(lcRes, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
 

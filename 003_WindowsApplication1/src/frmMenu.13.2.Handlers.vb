@@ -326,13 +326,6 @@ Partial Public Class frmMenu
         mnuLdPoaCategoryMaster.Enabled = False
     End Sub
 
-    Private Sub mnuLdEmployerMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdEmployerMaster.ItemClick
-        MainformDisplay()
-        FrmLDEmployerMaster.MdiParent = Me
-        FrmLDEmployerMaster.Show()
-        mnuLdEmployerMaster.Enabled = False
-    End Sub
-
     Private Sub mnuLDPledgeeMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDPledgeeMast.ItemClick
         MainformDisplay()
         frmLDPledgeeMaster.MdiParent = Me

@@ -134,4 +134,11 @@ Partial Public Class frmMenu
         mnuLdInvestorGroup.Enabled = False
     End Sub
 
+    Private Sub mnuLdEmployerMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdEmployerMaster.ItemClick
+        MainformDisplay()
+        FrmLDEmployerMaster.MdiParent = Me
+        FrmLDEmployerMaster.Show()
+        mnuLdEmployerMaster.Enabled = False
+    End Sub
+
 End Class

@@ -97,7 +97,7 @@ Public Class LdOtherMastersTests
             f.Dispose()
         Next
         For Each item In {"mnuLdCategoryMaster", "mnuLdChequeBookMaster", "mnuCommoditymaster", "mnuLDcustodianmast", "mnuldPrefixNumbermast",
-                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup"}
+                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup", "mnuLdEmployerMaster"}
             CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
         Next
     End Sub
@@ -339,6 +339,31 @@ Public Class LdOtherMastersTests
             Dim names = CType(rows, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Account Name"))).ToList()
             Assert.Contains("HDFC BANK CURRENT ACCOUNT", names)
             Assert.Contains("TERMINAL ONE", names)
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EmployerMasterAddsAnEmployerForAFirm()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Open(menu, "mnuLdEmployerMaster", shown)
+            ' Its list's query is the L&D query builder's, from the hidden string table: only its ORDER BY runs.
+            Assert.True(screen.GetType().Name = "FrmLDEmployerMaster" AndAlso shown.All(Function(m) m.Contains("Query :- Order by firmcode,employercode")), String.Join(" | ", shown))
+            Dim bar As DevExpress.XtraBars.BarManager = Member(Member(screen, "mnuBarAutomate"), "brMainMenu")
+            Toolbar(bar, "Add")
+            Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Member(screen, "ctxtEmployerCode").Text = "E1"
+            Member(screen, "ctxtEmployerName").Text = "ACME LTD"
+            Member(screen, "ctxtAdd1").Text = "1 MAIN ROAD"
+            Member(screen, "ntxtPinCode").Text = "400001"
+            Assert.Contains(Toolbar(bar, "Save", "Yes", "OK"), Function(m) m.EndsWith("Enter Correct Email-Id"))
+            Member(screen, "ctxtEmailIId").Text = "hr@acme.example"
+            Dim saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from ldemployermaster where firmcode = '1' and employercode = 'E1' and employername = 'ACME LTD' and address1 = '1 MAIN ROAD'")), String.Join(" | ", saved))
+            Assert.Contains(saved, Function(m) m.EndsWith("Employer Saved"))
         Finally
             CloseAll(menu)
         End Try
