@@ -178,7 +178,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub CustodianMasterAddsAndDeletesAParticipant()
+    Public Sub CustodianMasterAddsEditsAndDeletesAParticipant()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLDcustodianmast", Nothing)
@@ -194,6 +194,11 @@ Public Class LdOtherMastersTests
             Assert.True(1L = CLng(Scalar("select count(*) from tblcustodian where cfirmnumber = '1' and cexchcode = 'NSE' and ccustodian = 'P100' and ccustodianname = 'ABC CUSTODIAL'")), String.Join(" | ", saved))
             Assert.Equal("P100", Member(screen, "ctxtparticipantcode").Text)
 
+            Toolbar(screen, "brMainMenu", "Edit")
+            Member(screen, "ctxtcustinstitution").Text = "XYZ CUSTODIAL"
+            saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True("XYZ CUSTODIAL" = CStr(Scalar("select max(ccustodianname) from tblcustodian where ccustodian = 'P100'")), String.Join(" | ", saved))
+
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
             Assert.Equal(0L, CLng(Scalar("select count(*) from tblcustodian")))
         Finally
@@ -202,7 +207,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub PrefixMasterAddsAndDeletesASettlementsPrefixes()
+    Public Sub PrefixMasterAddsEditsAndDeletesASettlementsPrefixes()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuldPrefixNumbermast", Nothing)
@@ -218,6 +223,11 @@ Public Class LdOtherMastersTests
             Dim saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True(1L = CLng(Scalar("select count(*) from ldbo.billprefix where firmnumber = '1' and exchange = 'NSE' and groupcode = 'N' and groupname = 'NORMAL' and vallan = '2026001' and billprefix = 'BL'")), String.Join(" | ", saved))
 
+            Toolbar(screen, "brMainMenu", "Edit")
+            Member(screen, "ctxtBillPrefix").Text = "BX"
+            saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True("BX" = CStr(Scalar("select max(billprefix) from ldbo.billprefix where vallan = '2026001'")), String.Join(" | ", saved))
+
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
             Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.billprefix")))
         Finally
@@ -226,7 +236,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub CategoryMasterAddsAndEditsACategoryForAFirm()
+    Public Sub CategoryMasterAddsEditsAndDeletesACategoryForAFirm()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLdCategoryMaster", Nothing)
@@ -245,13 +255,16 @@ Public Class LdOtherMastersTests
             Member(screen, "ctxtDescp").Text = "Category uno"
             saved = Toolbar(bar, "Save", "Yes", "OK")
             Assert.True("Category uno" = CStr(Scalar("select max(ccategorydescription) from tblcategorymaster where ccategorycode = 'C1'")), String.Join(" | ", saved))
+
+            Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
+            Assert.True(0L = CLng(Scalar("select count(*) from tblcategorymaster where ccategorycode = 'C1'")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
     End Sub
 
     <Fact>
-    Public Sub ChequeBookMasterAddsAndEditsABanksBook()
+    Public Sub ChequeBookMasterAddsEditsAndDeletesABanksBook()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLdChequeBookMaster", Nothing)
@@ -269,6 +282,9 @@ Public Class LdOtherMastersTests
             Member(screen, "ntxtEndCheque").Text = "100060"
             saved = Toolbar(bar, "Save", "Yes", "OK")
             Assert.True(100060 = CDec(Scalar("select max(nendchequeno) from tblchqbook where cbankcode = 'HDFC01'")), String.Join(" | ", saved))
+
+            Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
+            Assert.True(0L = CLng(Scalar("select count(*) from tblchqbook where cbankcode = 'HDFC01'")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
