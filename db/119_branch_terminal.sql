@@ -442,3 +442,50 @@ BEGIN
   END IF;
   oresult := '99Branch Activation Saved Successfully';
 END $$;
+
+-- Common branch master (frmCommonBranchmaster): the depositories' companies (DP ids) and branches its look-ups and
+-- checks read over their links; the CDSL company row is the one db/120 (other masters) gives Profile Setting.
+CREATE TABLE dpcdsl.tblbranchmaster (nfirmnumber numeric, cbranchcode varchar(20), cbranchname varchar(100));
+INSERT INTO dpcdsl.tblbranchmaster VALUES (1, 'CDSLHO', 'CDSL HEAD OFFICE');
+CREATE TABLE dpnsdl.tblcompanymaster (cdpid varchar(10), nfirmnumber numeric);
+INSERT INTO dpnsdl.tblcompanymaster VALUES ('IN300001', 1);
+CREATE TABLE dpnsdl.tblbranchmaster (nfirmnumber numeric, cbranchcode varchar(20), cbranchname varchar(100));
+INSERT INTO dpnsdl.tblbranchmaster VALUES (1, 'NSDLHO', 'NSDL HEAD OFFICE');
+
+-- Adds (I), changes (U) or deletes (D) a common branch: its LD firm and branch and its CDSL and NSDL DP ids and
+-- branches. A back office whose connection flag is Y must hold the branch code given for it.
+CREATE PROCEDURE zensatro.sp_commonbrmast(OUT oresult varchar, IN infirmnumber numeric, IN icuact varchar, IN iccommonbrcode varchar,
+  IN icldbrcode varchar, IN iccdslbrcode varchar, IN icnsdlbrcode varchar, IN icldfirmcode varchar, IN incdsldpid numeric,
+  IN innsdlfirmnumber numeric, IN icnsdldpid varchar, IN icldconnection varchar, IN iccdslconnection varchar, IN icnsdlconnection varchar)
+LANGUAGE plpgsql AS $$
+DECLARE lccode varchar := trim(iccommonbrcode);
+BEGIN
+  IF coalesce(lccode, '') = '' THEN oresult := '98Code Cannot be Left Blank'; RETURN; END IF;
+  IF upper(icuact) = 'D' THEN
+    DELETE FROM zensatro.tblcommonbrmast WHERE ccommonbranchcode = lccode;
+    oresult := '99Record Deleted Successfully'; RETURN;
+  ELSIF upper(icuact) NOT IN ('I', 'U') THEN
+    oresult := '98Error: unknown mode ' || coalesce(icuact, ''); RETURN;
+  END IF;
+  IF upper(icuact) = 'I' AND EXISTS (SELECT 1 FROM zensatro.tblcommonbrmast WHERE ccommonbranchcode = lccode) THEN
+    oresult := '98Common Branch Code ' || lccode || ' already exists'; RETURN;
+  END IF;
+  IF icldconnection = 'Y' AND trim(icldbrcode) <> ''
+     AND NOT EXISTS (SELECT 1 FROM ldbo.branchho WHERE firmnumber = icldfirmcode AND branchcode = trim(icldbrcode)) THEN
+    oresult := '98LD Branch ' || trim(icldbrcode) || ' does not exist'; RETURN;
+  END IF;
+  IF iccdslconnection = 'Y' AND trim(iccdslbrcode) <> ''
+     AND NOT EXISTS (SELECT 1 FROM dpcdsl.tblbranchmaster WHERE cbranchcode = trim(iccdslbrcode)) THEN
+    oresult := '98CDSL Branch ' || trim(iccdslbrcode) || ' does not exist'; RETURN;
+  END IF;
+  IF icnsdlconnection = 'Y' AND trim(icnsdlbrcode) <> ''
+     AND NOT EXISTS (SELECT 1 FROM dpnsdl.tblbranchmaster WHERE cbranchcode = trim(icnsdlbrcode)) THEN
+    oresult := '98NSDL Branch ' || trim(icnsdlbrcode) || ' does not exist'; RETURN;
+  END IF;
+  DELETE FROM zensatro.tblcommonbrmast WHERE ccommonbranchcode = lccode;
+  INSERT INTO zensatro.tblcommonbrmast (ccommonbranchcode, cfirmname, cldfirmcode, cldbranchcode, ncdsldpid, ccdslbranchcode,
+                                        cnsdldpid, cnsdlbranchcode)
+  VALUES (lccode, (SELECT cfirmname FROM ldbo.tblfirmcreation WHERE cuserfirmcode = icldfirmcode LIMIT 1), icldfirmcode,
+          trim(icldbrcode), incdsldpid, trim(iccdslbrcode), trim(icnsdldpid), trim(icnsdlbrcode));
+  oresult := CASE upper(icuact) WHEN 'I' THEN '99Record Saved Successfully' ELSE '99Record Updated Successfully' END;
+END $$;

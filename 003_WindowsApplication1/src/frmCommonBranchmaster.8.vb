@@ -104,7 +104,7 @@ Public Class frmCommonBranchmaster
             LcStr += " ldbo.tblfirmcreation.cFirmname as CFIRMNAME,tblCommonbrmast.cLdbranchcode as CLDBRANCHCODE, "
             LcStr += " tblCommonbrmast.nCdsldpid as NCDSLDPID, tblCommonbrmast.cCdslbranchcode as CCDSLBRANCHCODE, "
             LcStr += " tblCommonbrmast.cNsdldpid as CNSDLDPID, tblCommonbrmast.cNsdlbranchcode as CNSDLBRANCHCODE "
-            LcStr += " from tblCommonbrmast tblCommonbrmast, ldbo.tblfirmcreation@cmldlink tblfirmcreation "
+            LcStr += " from tblCommonbrmast tblCommonbrmast, ldbo.tblfirmcreation@cmldlink "
             LcStr += " Where tblCommonbrmast.cldfirmcode=ldbo.tblfirmcreation.cUSerFirmcode "
             LcStr += "  Order By tblCommonbrmast.cCommonbranchcode "
             moDataTable = LD_DataTable(LcStr, gcUserId, gcUserPass, gcDataString(0), Errstr)
@@ -135,7 +135,7 @@ Public Class frmCommonBranchmaster
             lcQuery += " ldbo.tblfirmcreation.cFirmname as cFirmname,tblCommonbrmast.cLdbranchcode as cLdbranchcode, "
             lcQuery += " tblCommonbrmast.nCdsldpid as nCdsldpid, tblCommonbrmast.cCdslbranchcode as cCdslbranchcode, "
             lcQuery += " tblCommonbrmast.cNsdldpid as cNsdldpid, tblCommonbrmast.cNsdlbranchcode as cNsdlbranchcode "
-            lcQuery += " from tblCommonbrmast tblCommonbrmast, ldbo.tblfirmcreation@cmldlink tblfirmcreation "
+            lcQuery += " from tblCommonbrmast tblCommonbrmast, ldbo.tblfirmcreation@cmldlink "
             lcQuery += " Where tblCommonbrmast.cldfirmcode=ldbo.tblfirmcreation.cUSerFirmcode "
             ' Single quotes are doubled so the code stays inside the SQL literal.
             lcQuery += " and tblCommonbrmast.cCommonbranchcode= '" & Lcstr.Trim.Replace("'", "''") & "' "
@@ -297,7 +297,7 @@ Public Class frmCommonBranchmaster
             ' must stay the same.
             LcStr += "select ' ' as NDPID , 9 as NFIRMNUMBER from dual union all "
             LcStr += " Select trim(dpcdsl.tblcompanymaster.nDpid) as NDPID,dpcdsl.tblcompanymaster.nFirmnumber as NFIRMNUMBER "
-            LcStr += " from dpcdsl.tblcompanymaster@cmcdsllink tblcompanymaster order by NDPID "
+            LcStr += " from dpcdsl.tblcompanymaster@cmcdsllink order by NDPID "
             LoRsCDSLDpid = LD_DataTable(LcStr, gcUserId, gcUserPass, gcDataString(0), Errstr)
             Errstr = LD_FillLookUpCombo(leCDSLDPID, LcStr, gcUserId, gcUserPass, gcDataString(0), Nothing)
             LcStr = ""
@@ -428,7 +428,7 @@ Public Class frmCommonBranchmaster
             LcStr += " ldbo.tblfirmcreation.cFirmname as ""Firm Name"",tblCommonbrmast.cLdbranchcode as ""Ld Branch Code"", "
             LcStr += " tblCommonbrmast.nCdsldpid as ""CDSL DpId"", tblCommonbrmast.cCdslbranchcode as ""CDSL Branch"", "
             LcStr += " tblCommonbrmast.cNsdldpid as ""NSDL DpId"", tblCommonbrmast.cNsdlbranchcode as ""NSDL Branch"" "
-            LcStr += " from tblCommonbrmast tblCommonbrmast, ldbo.tblfirmcreation@cmldlink tblfirmcreation "
+            LcStr += " from tblCommonbrmast tblCommonbrmast, ldbo.tblfirmcreation@cmldlink "
             LcStr += " Where tblCommonbrmast.cldfirmcode=ldbo.tblfirmcreation.cUSerFirmcode "
             With MsFrm
                 .pcSearchFormCap = "Find : Common Branch Master "
@@ -465,7 +465,7 @@ Public Class frmCommonBranchmaster
             LcStr += " ldbo.tblfirmcreation.cFirmname as ""Firm Name"",tblCommonbrmast.cLdbranchcode as ""Ld Branch Code"", "
             LcStr += " tblCommonbrmast.nCdsldpid as ""CDSL DpId"", tblCommonbrmast.cCdslbranchcode as ""CDSL Branch"", "
             LcStr += " tblCommonbrmast.cNsdldpid as ""NSDL DpId"", tblCommonbrmast.cNsdlbranchcode as ""NSDL Branch"" "
-            LcStr += " from tblCommonbrmast tblCommonbrmast, ldbo.tblfirmcreation@cmldlink tblfirmcreation "
+            LcStr += " from tblCommonbrmast tblCommonbrmast, ldbo.tblfirmcreation@cmldlink "
             LcStr += " Where tblCommonbrmast.cldfirmcode=ldbo.tblfirmcreation.cUSerFirmcode "
             LcStr += "Order By tblCommonbrmast.cCommonbranchcode "
             With fillbrbrowseform

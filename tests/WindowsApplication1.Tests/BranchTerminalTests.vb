@@ -465,6 +465,50 @@ Public Class BranchTerminalTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The common branch master saves a new common branch with its LD firm and branch and its CDSL and NSDL DP ids and branches, lists
+    ''' it with its firm's name, and deletes it again.
+    ''' </summary>
+    <Fact>
+    Public Sub CommonBranchIsSavedListedAndDeleted()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim saved As String = "", left As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnecommbrmaster")
+                                     Toolbar(screen, "Add")
+                                     Field(Of Control)(screen, "ctxtBranchCode").Text = "FORTC"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leLDFirmName").EditValue = "1"
+                                     Field(Of Control)(screen, "ctxtLDBranch").Text = "HO"
+                                     Dim nsdl = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leNSDLDPID")
+                                     nsdl.EditValue = 1D
+                                     Raise(nsdl, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                                     Field(Of Control)(screen, "ctxtNSDLBranch").Text = "NSDLHO"
+                                     Dim cdsl = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leCDSLDPID")
+                                     cdsl.EditValue = 1D
+                                     Raise(cdsl, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                                     Field(Of Control)(screen, "ctxtCDSLBranch").Text = "CDSLHO"
+                                     Toolbar(screen, "Save")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCommonBranch")
+                                     For r = 0 To grid.RowCount - 1
+                                         If CStr(grid.GetRowCellValue(r, "CCOMMONBRANCHCODE")) = "FORTC" Then
+                                             saved = String.Join("/", {"CFIRMNAME", "CLDBRANCHCODE", "NCDSLDPID", "CCDSLBRANCHCODE", "CNSDLDPID", "CNSDLBRANCHCODE"}.Select(Function(c) CStr(grid.GetRowCellValue(r, c)).Trim()))
+                                         End If
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To grid.RowCount - 1
+                                         left.Add(CStr(grid.GetRowCellValue(r, "CCOMMONBRANCHCODE")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("::Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("Master Details Deleted Successfully", String.Join(vbLf, shown))
+        Assert.EndsWith("/HO/12000000/CDSLHO/IN300001/NSDLHO", saved)
+        Assert.DoesNotContain("FORTC", left)
+    End Sub
+
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
     Private Shared Function Texts(c As Control) As String
         Dim fi = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
