@@ -164,7 +164,22 @@ Module ModBranchDataCall
 
     Friend Function Branch_LD_ExecProcedure(p_SPName As String, p_Parameter As ArrayList, p_CalledFrom As Long) As String
         CheckCommunicationStatus()
-        Return ServiceEndpoint.CCMServiceClient.ExecuteProcedure(p_SPName, p_Parameter, p_CalledFrom, BranchConnString)
+        Return ServiceEndpoint.CCMServiceClient.ExecuteProcedure(p_SPName, ServiceParameters(p_Parameter), p_CalledFrom, BranchConnString)
+    End Function
+
+    ''' <summary>
+    ''' The procedure's arguments as the service reads them: "name|direction|type|value", direction 1 for an output
+    ''' (type 0 text, 1 cursor) and 0 for an input (type 1 number, 2 date, 0 text), where the client writes
+    ''' "name¥O¥C¥value" (O/I, then C, R, N or D).
+    ''' </summary>
+    Private Function ServiceParameters(paParameters As ArrayList) As ArrayList
+        Dim laParameters As New ArrayList
+        For Each lcParameter As String In paParameters
+            Dim laParts() As String = Split(lcParameter, "¥")
+            Dim lcType As String = If(laParts(1) = "O", If(laParts(2) = "R", "1", "0"), If(laParts(2) = "N", "1", If(laParts(2) = "D", "2", "0")))
+            laParameters.Add(laParts(0) & "|" & If(laParts(1) = "O", "1", "0") & "|" & lcType & "|" & laParts(3))
+        Next
+        Return laParameters
     End Function
 
     Friend Function Branch_LD_ExecProcedureTemp(p_SPName As String, p_Parameter As ArrayList, p_CalledFrom As Long, pTempTables As ArrayList, ByRef pcErrMessage As String) As DataSet

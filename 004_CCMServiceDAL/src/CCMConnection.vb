@@ -712,8 +712,9 @@ Public Class CCMConnection
                     ' order; the names only label the parameters.
                     lNumberOfRowAffected = .ExecuteNonQuery()
 
-                    ' 0 is declare, 1 is posting and 2 is general. Posting commits on OK, VL, FL,
-                    ' OE or an ER code other than 20001, and rolls back otherwise.
+                    ' 0 is declare, 1 is posting and 2 is general. Posting commits on OK, 99 (the
+                    ' client's procedures' success), VL, FL, OE or an ER code other than 20001, and
+                    ' rolls back otherwise.
                     If p_CalledFrom = 0 Then 'called in declare transaction
                         If lvListReturn Is Nothing Then
                             trans.Commit()
@@ -728,8 +729,9 @@ Public Class CCMConnection
                             LD_ExecProcedure = lvResult
                         End If
                     ElseIf p_CalledFrom = 1 Then 'called in posting transaction
-                        If lvListReturn Is Nothing Then
+                        If lvListReturn IsNot Nothing Then
                             If .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "OK" Or _
+                                .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "99" Or _
                                 .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "VL" Or _
                                 .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "FL" Or _
                                 .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "OE" Then

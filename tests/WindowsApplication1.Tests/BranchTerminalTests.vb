@@ -93,6 +93,53 @@ Public Class BranchTerminalTests
     <InlineData("mnuctclbranchcode", "ctxtctclbranch", "BRGROUP2", "grvwCtclBranch")>
     Public Sub CodeForTheTickedFirmIsSavedListedAndDeleted(item As String, box As String, code As String, list As String)
         LogIn()
+        SavedListedAndDeleted(item, box, code, list)
+    End Sub
+
+    ''' <summary>
+    ''' On a Branch login (through the service's host, started as BranchLoginTests starts it) the IP master saves, lists
+    ''' and deletes an address: the service runs the screen's procedure with the arguments the client hands it and
+    ''' commits on the procedure's "99".
+    ''' </summary>
+    <Fact>
+    Public Sub IpAddressIsSavedListedAndDeletedOnABranchLogin()
+        Dim exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
+        Dim start As New Diagnostics.ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(exe)}
+        start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim loginType = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
+        Dim output = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput\")
+        IO.Directory.CreateDirectory(output)
+        GetType(WindowsApplication1.Utility).GetField("XMLDirectory").SetValue(Nothing, output)
+        Using host = Diagnostics.Process.Start(start)
+            Try
+                For i = 1 To 60
+                    Try
+                        Using probe As New Net.Sockets.TcpClient("127.0.0.1", 8733)
+                            Exit For
+                        End Using
+                    Catch ex As Net.Sockets.SocketException
+                        Threading.Thread.Sleep(500)
+                    End Try
+                Next
+                Using login As New WindowsApplication1.frmLogin()
+                    Dim ok As Boolean
+                    LoginTests.Answering(Sub()
+                                             ok = login.OnLoginLoad()
+                                             loginType.SetValue(Nothing, 1)
+                                             ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                         End Sub)
+                    Assert.True(ok)
+                End Using
+                SavedListedAndDeleted("mnuIpMaster", "ctxtIpAddress", "10.0.0.3", "grvwIPMaster")
+            Finally
+                loginType.SetValue(Nothing, 0)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Opens the screen from its menu item, saves the code for the first firm, finds it in the list and deletes it.</summary>
+    Private Shared Sub SavedListedAndDeleted(item As String, box As String, code As String, list As String)
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
         Dim listed As New List(Of String), afterDelete As New List(Of String)
