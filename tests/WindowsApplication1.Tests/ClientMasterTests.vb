@@ -1,0 +1,162 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The client master (groups A1-client-master and A1-client-master-tabs) as frmMenu opens it for the seeded user after
+' the HO login, against the local database (db/start.sh). Needs an X display.
+Public Class ClientMasterTests
+    Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
+
+    Private Shared Sub LogIn()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+    End Sub
+
+    Private Shared Function Member(Of T)(owner As Object, name As String) As T
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim f = owner.GetType().GetField("_" & name, flags)
+        If f Is Nothing Then f = owner.GetType().GetField(name, flags)
+        Return CType(f.GetValue(owner), T)
+    End Function
+
+    ''' <summary>Clicks the menu item as the user does and gives the screen frmMenu's handler opened, with the messages shown.</summary>
+    Private Shared Function OpenFromMenu(menu As WindowsApplication1.frmMenu, item As String, ByRef shown As List(Of String)) As Form
+        Dim opened As Form = Nothing
+        shown = LoginTests.Answering(Sub()
+                                         menu.Show()
+                                         Member(Of DevExpress.XtraBars.BarItem)(menu, item).PerformClick()
+                                         Application.DoEvents()
+                                         opened = menu.MdiChildren.SingleOrDefault()
+                                     End Sub)
+        Return opened
+    End Function
+
+    Private Shared Function Mode() As String
+        Return CStr(Program.GetType("WindowsApplication1.generalmodule").GetField("gcClmastOption").GetValue(Nothing))
+    End Function
+
+    ''' <summary>Each item that opens the client master opens it in its own mode: new entry, test entry, retransmission
+    ''' and A/c type change; the tabs hold their user controls and these their fields.</summary>
+    <Theory>
+    <InlineData("MastInfo", "MasterInfo")>
+    <InlineData("mnuclientmasternew", "MasterInfo")>
+    <InlineData("Clientinfoforretransmit", "RetrasnmitMasterInfo")>
+    <InlineData("ClientInfoforacchange", "changeactype")>
+    Public Sub MenuItemOpensTheClientMasterInItsMode(item As String, expectedMode As String)
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, item, shown)
+        Try
+            Assert.NotNull(screen)
+            Assert.Equal("FrmClientMaster_New", screen.GetType().Name)
+            Assert.True(screen.Visible)
+            Assert.Equal(expectedMode, Mode())
+            Dim genInfo = Member(Of Control)(screen, "loUsrGenInfo")
+            Assert.Same(Member(Of Control)(screen, "tabgeneralinfo"), genInfo.Parent)
+            Assert.NotNull(Member(Of Control)(genInfo, "ctxtGenfirstname"))
+            Dim ld = Member(Of Control)(screen, "loUsrLDDetails")
+            Assert.Same(Member(Of Control)(screen, "tablddetails"), ld.Parent)
+            Assert.Same(ld, Member(Of Control)(ld, "ctxtldowncode").Parent.Parent)
+        Finally
+            screen?.Close()
+            menu.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NsdlMultiDpRecordsOpenFromTheirMenuItem()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "mnuViewNSDLMultiDPRec", shown)
+        Try
+            Assert.Equal("frmShowMultiDPNSDL", screen.GetType().Name)
+            Assert.True(screen.Visible)
+        Finally
+            screen?.Close()
+            menu.Close()
+        End Try
+    End Sub
+
+    ''' <summary>The PAN check of the KRA tab (generalmodule.pancheckwithAPI) under the HO login: with no PAN-service
+    ''' certificate set up (no password, so it looks in the certificate store by serial number), it stops before any
+    ''' request, shows its own failure and answers False.</summary>
+    <Fact>
+    Public Sub PanCheckWithoutCertificateShowsItsFailure()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            Dim answer As String = Nothing
+            Dim check = Program.GetType("WindowsApplication1.generalmodule").GetMethod("pancheckwithAPI")
+            shown = LoginTests.Answering(Sub() answer = CStr(check.Invoke(Nothing, New Object() {"ABCDE1234F", screen, False})))
+            Assert.Equal("False", answer)
+            Assert.Equal({"ZENSATRO - PAN Verify"}, shown)
+        Finally
+            screen?.Close()
+            menu.Close()
+        End Try
+    End Sub
+
+    ''' <summary>A Branch login (through the service's host, started as BranchLoginTests starts it) opens the client
+    ''' master from its menu item, and its PAN check goes to the service's pancheckwithAPI, which answers what it
+    ''' reaches: with no PAN-service certificate or URL set, the client shows the check's failure.</summary>
+    <Fact>
+    Public Sub BranchLoginOpensTheClientMasterAndItsPanCheckAsksTheService()
+        Dim lcExe As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
+        Dim loStart As New Diagnostics.ProcessStartInfo("mono", """" & lcExe & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(lcExe)}
+        loStart.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim loginType = Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
+        ' The service's replies unzip where the program writes them (Utility.XMLDirectory).
+        Dim lcOut As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput\")
+        IO.Directory.CreateDirectory(lcOut)
+        GetType(WindowsApplication1.Utility).GetField("XMLDirectory").SetValue(Nothing, lcOut)
+        Using loHost = Diagnostics.Process.Start(loStart)
+            Try
+                For i = 1 To 60
+                    Try
+                        Using loProbe As New Net.Sockets.TcpClient("127.0.0.1", 8733)
+                            Exit For
+                        End Using
+                    Catch ex As Net.Sockets.SocketException
+                        Threading.Thread.Sleep(500)
+                    End Try
+                Next
+                Using login As New WindowsApplication1.frmLogin()
+                    Dim ok As Boolean
+                    LoginTests.Answering(Sub()
+                                             ok = login.OnLoginLoad()
+                                             loginType.SetValue(Nothing, 1)
+                                             ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                         End Sub)
+                    Assert.True(ok)
+                End Using
+                Dim menu As New WindowsApplication1.frmMenu()
+                Dim shown As List(Of String) = Nothing
+                Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+                Try
+                    Assert.Equal("FrmClientMaster_New", screen.GetType().Name)
+                    Dim answer As String = Nothing
+                    Dim check = Program.GetType("WindowsApplication1.generalmodule").GetMethod("pancheckwithAPI")
+                    shown = LoginTests.Answering(Sub() answer = CStr(check.Invoke(Nothing, New Object() {"ABCDE1234F", screen, False})))
+                    Dim loClient As WindowsApplication1.DataProxy.DataServiceClient = Program.GetType("WindowsApplication1.ServiceEndpoint").GetField("CCMServiceClient").GetValue(Nothing)
+                    Dim reply = loClient.pancheckwithAPI("ABCDE1234F", "", "", "", "", "", "", "", "2")
+                    ' The service stops at signing the request (no certificate) and answers its error; the client shows it.
+                    Assert.StartsWith("Err", reply)
+                    Assert.Equal("ZENSATRO - PAN Verify", shown.Last())
+                    Assert.Equal("", answer)
+                Finally
+                    screen?.Close()
+                    menu.Close()
+                End Try
+            Finally
+                loginType.SetValue(Nothing, 0)
+                If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
+            End Try
+        End Using
+    End Sub
+End Class
