@@ -239,12 +239,13 @@ Public Class BranchTerminalTests
         Assert.Contains("HO/Y", listed)
     End Sub
 
-    ''' <summary>The back office terminal master saves a new terminal's codes for the chosen firm and lists it.</summary>
+    ''' <summary>The back office terminal master saves a new terminal's codes for the chosen firm and lists it, changes its
+    ''' include/exclude code, and deletes it from all firms.</summary>
     <Fact>
-    Public Sub BackOfficeTerminalIsSavedAndListed()
+    Public Sub BackOfficeTerminalIsSavedListedModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim terminals As New List(Of String)
+        Dim terminals As New List(Of String), modified As String = "", afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnuLdBackOfficeTerminal")
@@ -262,11 +263,24 @@ Public Class BranchTerminalTests
                                      For r = 0 To grid.RowCount - 1
                                          terminals.Add(CStr(grid.GetRowCellValue(r, "Terminal Code")))
                                      Next
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "cTxtIncludeExcludeCode").Text = "INC02"
+                                     Toolbar(screen, "Save")
+                                     For r = 0 To grid.RowCount - 1
+                                         If CStr(grid.GetRowCellValue(r, "Terminal Code")) = "T0002" Then modified = CStr(grid.GetRowCellValue(r, "Code"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To grid.RowCount - 1
+                                         afterDelete.Add(CStr(grid.GetRowCellValue(r, "Terminal Code")))
+                                     Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("T0002", terminals)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Updated Successfully")), String.Join(vbLf, shown))
+        Assert.Equal("INC02", modified.Trim())
+        Assert.DoesNotContain("T0002", afterDelete)
     End Sub
 
     ''' <summary>The CTCL terminal master activates a new CTCL id for the chosen firm, with its terminal, approved person and allotment details, and lists it when opened again.</summary>
