@@ -354,12 +354,13 @@ Public Class BranchTerminalTests
         Assert.Contains("FORT", branches)
     End Sub
 
-    ''' <summary>The CTCL terminal master saves a terminal with its replacing client code and product for the chosen firm and lists it.</summary>
+    ''' <summary>The CTCL terminal master saves a terminal with its replacing client code and product for the chosen firm and lists it,
+    ''' changes its replacing code, and deletes it.</summary>
     <Fact>
-    Public Sub CtclTerminalCodeIsSavedAndListed()
+    Public Sub CtclTerminalCodeIsSavedListedModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim terminals As New List(Of String)
+        Dim terminals As New List(Of String), modified As String = "", afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnuCTCLTermMast")
@@ -376,11 +377,23 @@ Public Class BranchTerminalTests
                                      For r = 0 To grid.RowCount - 1
                                          terminals.Add(CStr(grid.GetRowCellValue(r, "Teminal")))
                                      Next
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "cTXtReplaceClientCode").Text = "C0002"
+                                     Toolbar(screen, "Save")
+                                     For r = 0 To grid.RowCount - 1
+                                         If CStr(grid.GetRowCellValue(r, "Teminal")) = "GT01" Then modified = CStr(grid.GetRowCellValue(r, "Replace Code"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To grid.RowCount - 1
+                                         afterDelete.Add(CStr(grid.GetRowCellValue(r, "Teminal")))
+                                     Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("GT01", terminals)
+        Assert.Equal("C0002", modified.Trim())
+        Assert.DoesNotContain("GT01", afterDelete)
     End Sub
 
     ''' <summary>The IP master's Excel button writes its list to the output folder; the file read back holds the addresses.</summary>
