@@ -328,12 +328,12 @@ Public Class BranchTerminalTests
         Assert.Contains("100000000000002", ids)
     End Sub
 
-    ''' <summary>The L&amp;D branch master creates a branch for the ticked firm and lists it among the branches.</summary>
+    ''' <summary>The L&amp;D branch master creates a branch for the ticked firm and lists it among the branches, renames it, and deletes it.</summary>
     <Fact>
-    Public Sub BranchIsCreatedForTheTickedFirm()
+    Public Sub BranchIsCreatedModifiedAndDeletedForTheTickedFirm()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim branches As New List(Of String)
+        Dim branches As New List(Of String), modified As String = "", afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnuldbranchmaster")
@@ -347,11 +347,23 @@ Public Class BranchTerminalTests
                                      For r = 0 To list.RowCount - 1
                                          branches.Add(CStr(list.GetRowCellValue(r, "BRANCHCODE")))
                                      Next
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "ctxtbranchname").Text = "FORT BRANCH 2"
+                                     Toolbar(screen, "Save")
+                                     For r = 0 To list.RowCount - 1
+                                         If CStr(list.GetRowCellValue(r, "BRANCHCODE")) = "FORT" Then modified = CStr(list.GetRowCellValue(r, "BRANCHNAME"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To list.RowCount - 1
+                                         afterDelete.Add(CStr(list.GetRowCellValue(r, "BRANCHCODE")))
+                                     Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("FORT", branches)
+        Assert.Equal("FORT BRANCH 2", modified.Trim())
+        Assert.DoesNotContain("FORT", afterDelete)
     End Sub
 
     ''' <summary>The CTCL terminal master saves a terminal with its replacing client code and product for the chosen firm and lists it,
