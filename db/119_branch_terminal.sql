@@ -159,7 +159,8 @@ CREATE TABLE IF NOT EXISTS zensatro.tblccmkracountry (ccountrycode varchar(10), 
 INSERT INTO zensatro.tblccmkracountry (ccountrycode, ccountrydesc) VALUES ('IN', 'India');
 
 -- CIP score branch master (frmcipscorebranchmaster): for an age criterion and a branch, which CIP scores
--- move the client to the destination branch.
+-- move the client to the destination branch. This screen reads an answer starting "99" as its error and any other
+-- as done, so the procedure answers its errors with 99 and its work with 97 (which the client commits too).
 CREATE TABLE zensatro.tblcipscorebranch (
   cagecriteria varchar(20), cbranchcode varchar(20), cscoreblank varchar(1), cscore0 varchar(1), cscore1 varchar(1),
   cscore2 varchar(1), cscore3 varchar(1), cscore4 varchar(1), cscore5 varchar(1), cscore6 varchar(1),
@@ -173,21 +174,21 @@ LANGUAGE plpgsql AS $$
 BEGIN
   IF upper(icuact) = 'I' THEN
     IF EXISTS (SELECT 1 FROM zensatro.tblcipscorebranch WHERE cagecriteria = icagecriteria AND cbranchcode = icbranchcode) THEN
-      oresult := '98Branch ' || icbranchcode || ' already has scores for ' || icagecriteria; RETURN;
+      oresult := '99Branch ' || icbranchcode || ' already has scores for ' || icagecriteria; RETURN;
     END IF;
     INSERT INTO zensatro.tblcipscorebranch VALUES (icagecriteria, icbranchcode, icscoreblank, icscore0, icscore1, icscore2,
       icscore3, icscore4, icscore5, icscore6, icdestbranchcode);
-    oresult := '99Record Saved Successfully';
+    oresult := '97Record Saved Successfully';
   ELSIF upper(icuact) = 'U' THEN
     UPDATE zensatro.tblcipscorebranch SET cscoreblank = icscoreblank, cscore0 = icscore0, cscore1 = icscore1, cscore2 = icscore2,
       cscore3 = icscore3, cscore4 = icscore4, cscore5 = icscore5, cscore6 = icscore6, cdestbranchcode = icdestbranchcode
      WHERE cagecriteria = icagecriteria AND cbranchcode = icbranchcode;
-    oresult := '99Record Updated Successfully';
+    oresult := '97Record Updated Successfully';
   ELSIF upper(icuact) = 'D' THEN
     DELETE FROM zensatro.tblcipscorebranch WHERE cagecriteria = icagecriteria AND cbranchcode = icbranchcode;
-    oresult := '99Record Deleted Successfully';
+    oresult := '97Record Deleted Successfully';
   ELSE
-    oresult := '98Error: unknown mode ' || coalesce(icuact, '');
+    oresult := '99Error: unknown mode ' || coalesce(icuact, '');
   END IF;
 END $$;
 

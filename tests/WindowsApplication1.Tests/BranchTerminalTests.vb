@@ -208,11 +208,12 @@ Public Class BranchTerminalTests
         Assert.Contains("ZENSATRO - Ld Ctcl IP Master::IP Address can not be left balnk", shown)
     End Sub
 
-    ''' <summary>The CIP score branch master saves the scores that move a branch's clients, and lists them when opened again.</summary>
+    ''' <summary>The CIP score branch master saves the scores that move a branch's clients, adds a score to them and lists them, then
+    ''' deletes them.</summary>
     <Fact>
-    Public Sub CipScoresOfABranchAreSaved()
+    Public Sub CipScoresOfABranchAreSavedModifiedAndDeleted()
         LogIn()
-        Dim listed As New List(Of String)
+        Dim listed As New List(Of String), afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      Dim menu As New WindowsApplication1.frmMenu()
                                      menu.Show()
@@ -223,20 +224,25 @@ Public Class BranchTerminalTests
                                      Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leDestBranchType").EditValue = "HO"
                                      Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkscore3").Checked = True
                                      Toolbar(screen, "Save")
-                                     screen.Dispose()
-                                     menu.Dispose()
-                                     menu = New WindowsApplication1.frmMenu()
-                                     menu.Show()
-                                     screen = OpenFromMenu(menu, "mnuCIPScoreBranchMaster")
+                                     Toolbar(screen, "Edit")
+                                     Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkscore4").Checked = True
+                                     Toolbar(screen, "Save")
                                      Dim rows = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
                                      For r = 0 To rows.RowCount - 1
-                                         listed.Add(rows.GetRowCellValue(r, "CBRANCHCODE") & "/" & rows.GetRowCellValue(r, "CSCORE3"))
+                                         listed.Add(rows.GetRowCellValue(r, "CBRANCHCODE") & "/" & rows.GetRowCellValue(r, "CSCORE3") & rows.GetRowCellValue(r, "CSCORE4"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To rows.RowCount - 1
+                                         afterDelete.Add(CStr(rows.GetRowCellValue(r, "CBRANCHCODE")))
                                      Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
-        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
-        Assert.Contains("HO/Y", listed)
+        Assert.True(shown.Any(Function(m) m.EndsWith("::Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.True(shown.Any(Function(m) m.EndsWith("::Record Updated Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("HO/YY", listed)
+        Assert.Contains("Master Details Deleted Successfully", String.Join(vbLf, shown))
+        Assert.DoesNotContain("HO", afterDelete)
     End Sub
 
     ''' <summary>The back office terminal master saves a new terminal's codes for the chosen firm and lists it, changes its
