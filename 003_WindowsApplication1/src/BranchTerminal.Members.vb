@@ -111,6 +111,15 @@ End Class
 
 Partial Public Class FrmldBranchCtclLimit
     Private components As System.ComponentModel.IContainer
+
+    ''' <summary>
+    ''' The toolbar's Delete raises frmdelete, which no file handled; the save routine deletes the shown limit for the
+    ''' ticked firms when the action is neither an add nor an edit, after asking.
+    ''' </summary>
+    Private Sub FrmldBranchCtclLimit_FrmDelete() Handles Me.frmdelete
+        mucat = "D"
+        FrmldBranchCtclLimit_FrmSave()
+    End Sub
 End Class
 
 Partial Public Class frmBranchActivation

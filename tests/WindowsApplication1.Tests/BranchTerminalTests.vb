@@ -171,12 +171,13 @@ Public Class BranchTerminalTests
         Assert.True(shown.Where(Function(m) m.EndsWith("Record Deleted Successfully")).Count() = 1, String.Join(vbLf, shown))
     End Sub
 
-    ''' <summary>The branch CTCL limit master: the shown limit is modified and saved for its ticked firm.</summary>
+    ''' <summary>The branch CTCL limit master: the shown limit is modified and saved for its ticked firm, then deleted (and gone
+    ''' when the screen is opened again).</summary>
     <Fact>
-    Public Sub BranchCtclLimitIsModified()
+    Public Sub BranchCtclLimitIsModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim debit As Object = Nothing
+        Dim debit As Object = Nothing, left As Integer = -1
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnubranchctclmaster")
@@ -185,11 +186,20 @@ Public Class BranchTerminalTests
                                      Toolbar(screen, "Save")
                                      Dim limits = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwbranchctcllimit")
                                      debit = limits.GetRowCellValue(0, limits.Columns(3))
+                                     Toolbar(screen, "Delete")
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                     menu = New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnubranchctclmaster")
+                                     left = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwbranchctcllimit").RowCount
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Updated Successfully")), String.Join(vbLf, shown))
         Assert.Equal(250000D, CDec(debit))
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Deleted Successfully")), String.Join(vbLf, shown))
+        Assert.Equal(0, left)
     End Sub
 
     ''' <summary>The IP master's own message when the address is left empty.</summary>
