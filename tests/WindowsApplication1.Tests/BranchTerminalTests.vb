@@ -477,9 +477,12 @@ Public Class BranchTerminalTests
         Assert.Contains("NEATPC01", machines)
     End Sub
 
-    ''' <summary>The IP master's Browse lists the addresses; the one picked is shown on the screen.</summary>
-    <Fact>
-    Public Sub BrowsedAddressIsShown()
+    ''' <summary>The IP, common branch and back office terminal masters' Browse lists the records and shows the one picked.</summary>
+    <Theory>
+    <InlineData("mnuIpMaster", "ctxtIpAddress", "10.0.0.1")>
+    <InlineData("mnecommbrmaster", "ctxtBranchCode", "HO")>
+    <InlineData("mnuLdBackOfficeTerminal", "cTxtTerminalNo", "T0001")>
+    Public Sub BrowsedRecordIsShown(item As String, box As String, expected As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim shownAddress As String = Nothing
@@ -487,7 +490,7 @@ Public Class BranchTerminalTests
         AddHandler t.Tick, Sub()
                                Dim browse = Application.OpenForms.OfType(Of WindowsApplication1.FrmCommonBrowse)().FirstOrDefault()
                                If browse Is Nothing OrElse Not browse.Visible Then Return
-                               ' The user presses Enter on the first address listed.
+                               ' The user presses Enter on the first record listed.
                                Dim grid = CType(browse.Controls.Find("grconBrowse", True).Single(), DevExpress.XtraGrid.GridControl)
                                CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
                                Dim rows = grid.Controls.OfType(Of DataGridView)().Single()
@@ -496,16 +499,16 @@ Public Class BranchTerminalTests
         t.Start()
         Try
             menu.Show()
-            Dim screen = OpenFromMenu(menu, "mnuIpMaster")
-            Field(Of Control)(screen, "ctxtIpAddress").Text = ""
+            Dim screen = OpenFromMenu(menu, item)
+            Field(Of Control)(screen, box).Text = ""
             Toolbar(screen, "Browse")
-            shownAddress = Field(Of Control)(screen, "ctxtIpAddress").Text
+            shownAddress = Field(Of Control)(screen, box).Text
             screen.Dispose()
             menu.Hide()
         Finally
             t.Stop()
         End Try
-        Assert.Equal("10.0.0.1", shownAddress)
+        Assert.Equal(expected, shownAddress.Trim())
     End Sub
 
     ''' <summary>Runs the control's own handler of that event (OnKeyDown, OnValidating, ...) as the user's key or leaving the box does.</summary>
