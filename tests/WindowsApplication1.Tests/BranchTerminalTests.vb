@@ -299,12 +299,13 @@ Public Class BranchTerminalTests
         Assert.DoesNotContain("T0002", afterDelete)
     End Sub
 
-    ''' <summary>The CTCL terminal master activates a new CTCL id for the chosen firm, with its terminal, approved person and allotment details, and lists it when opened again.</summary>
+    ''' <summary>The CTCL terminal master activates a new CTCL id for the chosen firm, with its terminal, approved person and allotment details,
+    ''' and lists it when opened again; the shown id's contact person is changed for the ticked firm, and the id deleted from all firms.</summary>
     <Fact>
-    Public Sub CtclTerminalIsActivatedAndListed()
+    Public Sub CtclTerminalIsActivatedListedModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim ids As New List(Of String)
+        Dim ids As New List(Of String), shownId As String = "", modified As String = "", afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
@@ -337,11 +338,34 @@ Public Class BranchTerminalTests
                                      For r = 0 To grid.RowCount - 1
                                          ids.Add(CStr(grid.GetRowCellValue(r, "CTCL ID No")))
                                      Next
+                                     shownId = Field(Of Control)(screen, "cTxtODCtclNo").Text.Trim()
+                                     Toolbar(screen, "Edit")
+                                     ' The city list loads when its box is first made, after the record is shown, so the user picks the city again.
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeCity").EditValue = "MUMBAI"
+                                     Field(Of Control)(screen, "cTxtContactPerson").Text = "NEW CONTACT"
+                                     Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwFirm").SetRowCellValue(0, "Select", 1)
+                                     Toolbar(screen, "Save")
+                                     ' The saved record is shown again as the database holds it.
+                                     modified = Field(Of Control)(screen, "cTxtContactPerson").Text
+                                     Toolbar(screen, "Delete")
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                     menu = New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
+                                     grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCTCLTerminal")
+                                     For r = 0 To grid.RowCount - 1
+                                         afterDelete.Add(CStr(grid.GetRowCellValue(r, "CTCL ID No")))
+                                     Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("100000000000002", ids)
+        Assert.Equal("NEW CONTACT", modified.Trim())
+        Assert.Contains("Record Deleted Successfully", String.Join(vbLf, shown))
+        Assert.DoesNotContain(shownId, afterDelete)
+        Assert.Equal(ids.Count - 1, afterDelete.Count)
     End Sub
 
     ''' <summary>The L&amp;D branch master creates a branch for the ticked firm and lists it among the branches, renames it, and deletes it.</summary>
