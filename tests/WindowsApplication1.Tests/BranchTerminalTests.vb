@@ -475,12 +475,13 @@ Public Class BranchTerminalTests
         Assert.Contains("10.0.0.1", text.ToString())
     End Sub
 
-    ''' <summary>The NEAT terminal master registers a machine for the chosen firm and lists it.</summary>
+    ''' <summary>The NEAT terminal master registers a machine for the chosen firm and lists it, changes its terminal user id, and
+    ''' deletes it (gone when the screen is opened again).</summary>
     <Fact>
-    Public Sub NeatTerminalIsRegistered()
+    Public Sub NeatTerminalIsRegisteredModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim machines As New List(Of String)
+        Dim machines As New List(Of String), modified As String = "", afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnuNeatTerminalRegistration")
@@ -494,11 +495,30 @@ Public Class BranchTerminalTests
                                      For r = 0 To all.RowCount - 1
                                          machines.Add(CStr(all.GetRowCellValue(r, all.Columns(0))))
                                      Next
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "cTxtTerminalID").Text = "NEAT0002"
+                                     Toolbar(screen, "Save")
+                                     For r = 0 To all.RowCount - 1
+                                         If CStr(all.GetRowCellValue(r, "NeatTerminalMachine")) = "NEATPC01" Then modified = CStr(all.GetRowCellValue(r, "UserID"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                     menu = New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuNeatTerminalRegistration")
+                                     all = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVWAllData")
+                                     For r = 0 To all.RowCount - 1
+                                         afterDelete.Add(CStr(all.GetRowCellValue(r, all.Columns(0))))
+                                     Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("NEATPC01", machines)
+        Assert.Equal("NEAT0002", modified.Trim())
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Deleted Successfully")), String.Join(vbLf, shown))
+        Assert.DoesNotContain("NEATPC01", afterDelete)
     End Sub
 
     ''' <summary>The IP, common branch and back office terminal masters' Browse lists the records and shows the one picked.</summary>
