@@ -448,16 +448,18 @@ Public Class BranchTerminalTests
         Assert.DoesNotContain("GT01", afterDelete)
     End Sub
 
-    ''' <summary>The IP master's Excel button writes its list to the output folder; the file read back holds the addresses.</summary>
-    <Fact>
-    Public Sub IpListIsExportedToExcel()
+    ''' <summary>The IP and branch group masters' Excel button writes the list to the output folder; the file read back holds its codes.</summary>
+    <Theory>
+    <InlineData("mnuIpMaster", "10.0.0.1")>
+    <InlineData("mnuctclbranchcode", "HOGROUP")>
+    Public Sub ListIsExportedToExcel(item As String, code As String)
         LogIn()
         Dim folder = CStr(GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcLocalOutPutFolder").GetValue(Nothing))
         IO.Directory.CreateDirectory(folder.Replace("\", "/"))
         Dim menu As New WindowsApplication1.frmMenu()
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
-                                     Dim screen = OpenFromMenu(menu, "mnuIpMaster")
+                                     Dim screen = OpenFromMenu(menu, item)
                                      Toolbar(screen, "Excel")
                                      screen.Dispose()
                                      menu.Hide()
@@ -472,7 +474,7 @@ Public Class BranchTerminalTests
                 End Using
             Next
         End Using
-        Assert.Contains("10.0.0.1", text.ToString())
+        Assert.Contains(code, text.ToString())
     End Sub
 
     ''' <summary>The NEAT terminal master registers a machine for the chosen firm and lists it, changes its terminal user id, and
