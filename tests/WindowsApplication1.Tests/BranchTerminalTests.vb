@@ -618,13 +618,13 @@ Public Class BranchTerminalTests
 
     ''' <summary>
     ''' The common branch master saves a new common branch with its LD firm and branch and its CDSL and NSDL DP ids and branches, lists
-    ''' it with its firm's name, and deletes it again.
+    ''' it with its firm's name, moves it to another LD branch, and deletes it again.
     ''' </summary>
     <Fact>
-    Public Sub CommonBranchIsSavedListedAndDeleted()
+    Public Sub CommonBranchIsSavedListedModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim saved As String = "", left As New List(Of String)
+        Dim saved As String = "", modified As String = "", left As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnecommbrmaster")
@@ -647,6 +647,12 @@ Public Class BranchTerminalTests
                                              saved = String.Join("/", {"CFIRMNAME", "CLDBRANCHCODE", "NCDSLDPID", "CCDSLBRANCHCODE", "CNSDLDPID", "CNSDLBRANCHCODE"}.Select(Function(c) CStr(grid.GetRowCellValue(r, c)).Trim()))
                                          End If
                                      Next
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "ctxtLDBranch").Text = "MUM"
+                                     Toolbar(screen, "Save")
+                                     For r = 0 To grid.RowCount - 1
+                                         If CStr(grid.GetRowCellValue(r, "CCOMMONBRANCHCODE")) = "FORTC" Then modified = CStr(grid.GetRowCellValue(r, "CLDBRANCHCODE"))
+                                     Next
                                      Toolbar(screen, "Delete")
                                      For r = 0 To grid.RowCount - 1
                                          left.Add(CStr(grid.GetRowCellValue(r, "CCOMMONBRANCHCODE")))
@@ -657,6 +663,8 @@ Public Class BranchTerminalTests
         Assert.True(shown.Any(Function(m) m.EndsWith("::Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("Master Details Deleted Successfully", String.Join(vbLf, shown))
         Assert.EndsWith("/HO/12000000/CDSLHO/IN300001/NSDLHO", saved)
+        Assert.True(shown.Any(Function(m) m.EndsWith("::Record Updated Successfully")), String.Join(vbLf, shown))
+        Assert.Equal("MUM", modified.Trim())
         Assert.DoesNotContain("FORTC", left)
     End Sub
 
