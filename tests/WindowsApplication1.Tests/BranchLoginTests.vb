@@ -13,8 +13,8 @@ Public Class BranchLoginTests
         Return Program.GetType("WindowsApplication1.generalmodule").GetField(name)
     End Function
 
-    <Fact>
-    Public Sub SeededUserLogsInThroughTheServiceAndQueries()
+    ''' <summary>Starts the service's host (as tests/CCMService.Tests does) and waits for its port 8733.</summary>
+    Friend Shared Function StartedHost() As Process
         Dim lcExe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
         Dim loStart As New ProcessStartInfo("mono", """" & lcExe & """") With {.UseShellExecute = False, .WorkingDirectory = Path.GetDirectoryName(lcExe)}
         loStart.EnvironmentVariables("MONO_IOMAP") = "all"
@@ -23,17 +23,23 @@ Public Class BranchLoginTests
         Dim lcOut As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput\")
         Directory.CreateDirectory(lcOut)
         GetType(WindowsApplication1.Utility).GetField("XMLDirectory").SetValue(Nothing, lcOut)
-        Using loHost As Process = Process.Start(loStart)
+        Dim loHost As Process = Process.Start(loStart)
+        For i As Integer = 1 To 60
             Try
-                For i As Integer = 1 To 60
-                    Try
-                        Using loProbe As New TcpClient("127.0.0.1", 8733)
-                            Exit For
-                        End Using
-                    Catch ex As SocketException
-                        Threading.Thread.Sleep(500)
-                    End Try
-                Next
+                Using loProbe As New TcpClient("127.0.0.1", 8733)
+                    Exit For
+                End Using
+            Catch ex As SocketException
+                Threading.Thread.Sleep(500)
+            End Try
+        Next
+        Return loHost
+    End Function
+
+    <Fact>
+    Public Sub SeededUserLogsInThroughTheServiceAndQueries()
+        Using loHost As Process = StartedHost()
+            Try
                 Using login As New WindowsApplication1.frmLogin()
                     Dim ok As Boolean
                     ' The Branch type reaches the login control as frmMenu's relogin brings it (through gLoginType).

@@ -7,11 +7,18 @@ Public Class OtherMastersTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase
     Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
 
-    ''' <summary>Logs in as frmLogin does and gives frmMenu, the default instance the screens name.</summary>
-    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+    ''' <summary>
+    ''' Logs in as frmLogin does (a Branch login as frmMenu's relogin brings its type, through gLoginType) and gives
+    ''' frmMenu, the default instance the screens name.
+    ''' </summary>
+    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            LoginTests.Answering(Sub()
+                                     ok = login.OnLoginLoad()
+                                     Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
+                                     ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                 End Sub)
             Assert.True(ok)
         End Using
         Dim forms = Program.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Any).GetValue(Nothing)
@@ -100,8 +107,8 @@ Public Class OtherMastersTests
     End Function
 
     ''' <summary>Opens the screen from its menu item as the user does; gives the screen and the menu item.</summary>
-    Private Shared Function Opened(item As String, screenName As String) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
-        Dim menu = LoggedInMenu()
+    Private Shared Function Opened(item As String, screenName As String, Optional branch As Boolean = False) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
+        Dim menu = LoggedInMenu(branch)
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
         Doing(Sub() button.PerformClick())
         Return (menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed), button)
@@ -197,6 +204,37 @@ Public Class OtherMastersTests
         Finally
             Leave(opened)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A Branch login: the reject reason master opens and loads its list through the service's host, and Browse
+    ''' finds there the reason saved on the HO login. (Its procedure calls stop at the service: see the README.)
+    ''' </summary>
+    <Fact>
+    Public Sub BranchLoginListsAndFindsThroughTheService()
+        Dim opened = Me.Opened("mnureason", "frmRejReasonMaster")
+        Try
+            Click(opened.Screen, "Add")
+            Type(opened.Screen, "ntxtReasonCode", "51")
+            Type(opened.Screen, "ctxtReasonDescription", "Stamp missing")
+            Click(opened.Screen, "Save")
+        Finally
+            Leave(opened)
+        End Try
+        Using host = BranchLoginTests.StartedHost()
+            opened = Nothing
+            Try
+                opened = Me.Opened("mnureason", "frmRejReasonMaster", branch:=True)
+                ' The browse window lists the reasons read through the service; the action audit that follows is a
+                ' procedure call, which stops at the service (its message is not checked here).
+                Assert.Equal("Browse :Reject Reason Master Details", Click(opened.Screen, "Browse", pick:="51").First())
+                Assert.Equal("Stamp missing", CStr(Member(opened.Screen, "ctxtReasonDescription").Text))
+            Finally
+                Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
     End Sub
 
     ''' <summary>
