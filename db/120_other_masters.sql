@@ -289,6 +289,23 @@ END $$;
 CREATE TABLE IF NOT EXISTS ldbo.tblmasterlabelidentifier (coldidentifier varchar(30), clabelidentifier varchar(30), cdatatype varchar(10),
   nstartfrom numeric, nendto numeric, dstartfrom date, nlabelnumber numeric, cfirmnumber varchar(10));
 GRANT ALL ON ldbo.tblmasterlabelidentifier TO dba;
+INSERT INTO ldbo.tblmasterlabelidentifier (coldidentifier, clabelidentifier, cdatatype, nstartfrom, nendto, dstartfrom, nlabelnumber, cfirmnumber) VALUES
+('CFIELD1', 'Occupation', 'Character', 0, 0, DATE '2020-04-01', 1, '1'),
+('NFIELD1', 'Dependants', 'Numeric', 0, 10, DATE '2020-04-01', 2, '1');
+-- Its save: the file the screen sent by FTP into the import folder (per row the old identifier, label, data type,
+-- range, dates, label number and firm; a last line of commas) gives each of the firm's identifiers its label,
+-- type and range.
+CREATE PROCEDURE zensatro.sp_cmmasterlabel(OUT oresult varchar, IN iuact varchar, IN icfilename varchar, IN icfiledir varchar)
+LANGUAGE plpgsql AS $$
+DECLARE r text[];
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), icfilename) LOOP
+    UPDATE ldbo.tblmasterlabelidentifier SET clabelidentifier = r[2], cdatatype = r[3], nstartfrom = nullif(r[4], '')::numeric,
+      nendto = nullif(r[5], '')::numeric
+    WHERE cfirmnumber = r[9] AND coldidentifier = r[1];
+  END LOOP;
+  oresult := '99Record Saved Successfully';
+END $$;
 
 -- Product and Sub-product Masters.
 CREATE PROCEDURE zensatro.sp_product(OUT oresult varchar, IN icuact varchar, IN icproductcode varchar, IN icproductname varchar,

@@ -179,13 +179,16 @@ Namespace DevExpress.XtraEditors
             If link IsNot Nothing Then Process.Start(Convert.ToString(link))
         End Sub
 
-        ''' <summary>Raises OpenLink; an unhandled link is started as a process.</summary>
+        ''' <summary>Raises OpenLink; an unhandled link is started as a process, and a caption that names none ("Refresh") opens nothing.</summary>
         Public Sub ShowLink()
             Dim e As New OpenLinkEventArgs(EditValue)
             RaiseEvent OpenLink(Me, e)
             If Properties.RaiseOpenLink(Me, e) OrElse e.Handled Then Return
             Dim target = Convert.ToString(e.EditValue)
-            If target <> "" Then Process.Start(target)
+            Try
+                If target <> "" Then Process.Start(target)
+            Catch ex As System.ComponentModel.Win32Exception
+            End Try
         End Sub
 
         ''' <summary>Opens the editor's own link, as a click on it does.</summary>

@@ -296,6 +296,42 @@ Public Class OtherMastersTests
         Assert.True(shown.Count = 0, String.Join(" | ", shown))
     End Sub
 
+    ''' <summary>
+    ''' Master Label: pick a firm, Refresh lists its labels, rename one and Save: the file goes to the FTP host and
+    ''' SP_CMMASTERLABEL stores the labels; Exit closes it.
+    ''' </summary>
+    <Fact>
+    Public Sub MasterLabelSavesAFirmsLabelsThroughTheFtpHost()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = Me.Opened("mnulabel", "frmMasterLabel")
+            Dim screen = opened.Screen
+            Try
+                Dim firm = CType(Member(screen, "leldfirmname"), DevExpress.XtraEditors.LookUpEdit)
+                firm.Focus()
+                firm.EditValue = "1"
+                Doing(Sub() CType(Member(screen, "ccboMasterSelection"), Control).Focus())
+                Assert.False(firm.Enabled)
+                Dim refresh = CType(Member(screen, "hleRefresh"), DevExpress.XtraEditors.HyperLinkEdit)
+                Assert.Empty(Doing(Sub() refresh.ShowBrowser()))
+                Dim view = CType(Member(screen, "grVwMasterLabel"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Assert.Equal(2, view.RowCount)
+                Dim row = Enumerable.Range(0, 2).Single(Function(r) CStr(view.GetRowCellValue(r, "COLDIDENTIFIER")) = "CFIELD1")
+                view.SetRowCellValue(row, "CLABELIDENTIFIER", "Profession")
+
+                Dim save = CType(Member(screen, "hleSave"), DevExpress.XtraEditors.HyperLinkEdit)
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Doing(Sub() save.ShowBrowser()))
+                Assert.Contains("MasterLabel.csv", ftp.Received)
+                Dim stored = Rows("select clabelidentifier from ldbo.tblmasterlabelidentifier where cfirmnumber = '1' order by nlabelnumber")
+                Assert.Equal({"Profession", "Dependants"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+
+                Assert.Equal({"Do You Want To Exit"}, Doing(Sub() CType(Member(screen, "hleExit"), DevExpress.XtraEditors.HyperLinkEdit).ShowBrowser()))
+                Assert.True(screen.IsDisposed)
+            Finally
+                Leave(opened)
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>Profile Setting: edit the slab display and the number of checkers, test the connections, save.</summary>
     <Fact>
     Public Sub ProfileSettingSavesAfterItsConnectionTest()
