@@ -350,7 +350,7 @@ Public Class OtherMastersTests
         End Try
     End Sub
 
-    ''' <summary>CM Document Master: add a document of a proof and save, find it with Browse, delete it.</summary>
+    ''' <summary>CM Document Master: add a document of a proof and save, find it with Browse, modify it, export the list, delete it.</summary>
     <Fact>
     Public Sub DocumentIsAddedFoundAndDeletedThroughItsToolbar()
         Dim opened = Me.Opened("mnudocmaster", "frmCmMaster")
@@ -367,6 +367,15 @@ Public Class OtherMastersTests
             Dim found = Click(screen, "Browse", pick:=CStr(stored.Rows(0)(0)))
             Assert.Equal({"Browse :Document Master Details"}, found)
             Assert.Equal("PAN", CStr(Member(screen, "ctxtDocumentCode").Text))
+
+            Click(screen, "Edit")
+            Type(screen, "ctxtDocumentDescription", "PAN card copy")
+            Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, Click(screen, "Save"))
+            Assert.Equal("PAN card copy", CStr(Rows("select cdocumentdesc from tblcmdocument where cdocumentcode = 'PAN'").Rows(0)(0)))
+            Dim exported = Click(screen, "Excel")
+            Assert.Contains("PAN card copy", exported)
+
+            Click(screen, "Browse", pick:=CStr(stored.Rows(0)(0)))
             Click(screen, "Delete")
             Assert.Equal(0, Rows("select 1 from tblcmdocument where cdocumentcode = 'PAN'").Rows.Count)
         Finally
