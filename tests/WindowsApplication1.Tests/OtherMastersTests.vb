@@ -239,10 +239,10 @@ Public Class OtherMastersTests
 
     ''' <summary>
     ''' The derivatives market through its toolbar: add a derivative for the ticked firm and save, find it with
-    ''' Browse, delete it from all firms, exit.
+    ''' Browse, change its multiplier, export the company list, delete it from all firms, exit.
     ''' </summary>
     <Fact>
-    Public Sub DerivativeIsAddedFoundAndDeletedThroughItsToolbar()
+    Public Sub DerivativeIsAddedFoundModifiedAndDeletedThroughItsToolbar()
         Dim opened = Me.Opened("mnubravaNixsMaster", "FrmBravaNixsMaster")
         Dim screen = opened.Screen
         Try
@@ -264,6 +264,15 @@ Public Class OtherMastersTests
             Click(screen, "Browse", pick:="1")
             Assert.Equal("NIFTYFUT", CStr(Member(screen, "cTxtSearchCode").Text))
             Assert.Equal("50", CStr(Member(screen, "cTxtContractMul").Text))
+
+            Click(screen, "Edit")
+            Type(screen, "cTxtContractMul", "75")
+            Assert.Equal({"Do you want to save this Record ?", "Record Saved Successfully"}, Click(screen, "Save"))
+            Assert.Equal("75", CStr(Rows("select multiplier from company where oowncode = 'NIFTYFUT'").Rows(0)(0)))
+            ' The export is the firms' company list loaded at start-up.
+            Dim exported = Click(screen, "Excel")
+            Assert.Contains("Own Code", exported)
+            Assert.Contains("RELIANCE", exported)
 
             Assert.Equal({"Do You want to Delete this Record from all Firms ?", "Record Deleted Successfully"}, Click(screen, "Delete"))
             Assert.Equal(0, Rows("select 1 from company where oowncode = 'NIFTYFUT'").Rows.Count)
@@ -352,7 +361,7 @@ Public Class OtherMastersTests
 
     ''' <summary>CM Document Master: add a document of a proof and save, find it with Browse, modify it, export the list, delete it.</summary>
     <Fact>
-    Public Sub DocumentIsAddedFoundAndDeletedThroughItsToolbar()
+    Public Sub DocumentIsAddedFoundModifiedAndDeletedThroughItsToolbar()
         Dim opened = Me.Opened("mnudocmaster", "frmCmMaster")
         Dim screen = opened.Screen
         Try
