@@ -216,7 +216,7 @@ CREATE TABLE zensatro.tblcmdocument (ndocumentid numeric(10) PRIMARY KEY, cproof
   cdocumentdesc varchar(100), cuploadformat varchar(1), cfilename varchar(200), pdocformat bytea);
 CREATE PROCEDURE zensatro.sp_document(OUT oresult varchar, IN icuact varchar, IN icproofid varchar, IN icdocumentcode varchar,
   IN icdocumentdesc varchar, IN indocumentid numeric, IN icuploadformat varchar DEFAULT NULL, IN icfilename varchar DEFAULT NULL)
-LANGUAGE plpgsql AS $$
+LANGUAGE plpgsql SECURITY DEFINER AS $$
 BEGIN
   IF upper(icuact) = 'I' THEN
     IF EXISTS (SELECT 1 FROM zensatro.tblcmdocument WHERE cproofid = icproofid AND cdocumentcode = icdocumentcode) THEN
@@ -234,6 +234,13 @@ BEGIN
   ELSE
     DELETE FROM zensatro.tblcmdocument WHERE ndocumentid = indocumentid;
     oresult := '99Record Deleted Successfully';
+    RETURN;
+  END IF;
+  -- A document with its format: the file the screen sent by FTP before, from the import folder.
+  IF icuploadformat = 'Y' AND coalesce(icfilename, '') <> '' THEN
+    UPDATE zensatro.tblcmdocument
+    SET pdocformat = pg_read_binary_file(rtrim((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), '/') || '/' || icfilename)
+    WHERE cproofid = icproofid AND cdocumentcode = icdocumentcode;
   END IF;
 END $$;
 

@@ -32,7 +32,7 @@ Public Class OtherMastersTests
     ''' Does one step as the user does and answers each window it opens: a message box with <paramref name="answer"/>
     ''' (its text is kept), the browse window by double-clicking the row whose first cell is <paramref name="pick"/>.
     ''' </summary>
-    Private Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
+    Private Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing, Optional file As String = Nothing) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
@@ -61,6 +61,13 @@ Public Class OtherMastersTests
                                            Next
                                        Next
                                        f.Close()
+                                   ElseIf file IsNot Nothing AndAlso f.GetType().FullName.EndsWith("CommonDialog+DialogForm") Then
+                                       ' The open-file window: the user types the file's path and clicks Open.
+                                       shown.Add(f.Text)
+                                       Dim all = Descendants(f).ToList()
+                                       all.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                       all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")?.PerformClick()
+                                       If f.Visible Then f.Close()
                                    Else
                                        shown.Add(f.Text)
                                        f.Close()
@@ -75,6 +82,15 @@ Public Class OtherMastersTests
             t.Stop()
         End Try
         Return shown
+    End Function
+
+    Private Shared Iterator Function Descendants(parent As Control) As IEnumerable(Of Control)
+        For Each child As Control In parent.Controls
+            Yield child
+            For Each inner In Descendants(child)
+                Yield inner
+            Next
+        Next
     End Function
 
     Private Shared Function Member(screen As Form, name As String) As Object
@@ -390,5 +406,38 @@ Public Class OtherMastersTests
         Finally
             Leave(opened)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' CM Document Master: a document with its format file, picked through the open-file window; Save sends the file
+    ''' to the FTP host and the document keeps its bytes.
+    ''' </summary>
+    <Fact>
+    Public Sub DocumentUploadsItsFormatThroughTheFtpHost()
+        Dim picture = IO.Path.Combine(IO.Path.GetTempPath(), "panformat.jpg")
+        Using image As New Drawing.Bitmap(8, 8)
+            image.Save(picture, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = Me.Opened("mnudocmaster", "frmCmMaster")
+            Dim screen = opened.Screen
+            Try
+                Click(screen, "Add")
+                CType(Member(screen, "leDocumenttype"), DevExpress.XtraEditors.BaseEdit).EditValue = "POI"
+                Type(screen, "ctxtDocumentCode", "PANF")
+                Type(screen, "ctxtDocumentDescription", "PAN card format")
+                CType(Member(screen, "chkUploadFormat"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                Dim load = CType(Member(screen, "btnLoadDoc"), Control)
+                Doing(Sub() GetType(Control).GetMethod("OnClick", Any).Invoke(load, {EventArgs.Empty}), file:=picture)
+                Assert.Equal(picture, load.Text)
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Click(screen, "Save"))
+                Assert.Contains("panformat.jpg", ftp.Received)
+                Dim stored = Rows("select cuploadformat, cfilename, pdocformat from tblcmdocument where cdocumentcode = 'PANF'")
+                Assert.Equal({"Y", "panformat.jpg"}, {CStr(stored.Rows(0)(0)), CStr(stored.Rows(0)(1))})
+                Assert.Equal(IO.File.ReadAllBytes(picture), CType(stored.Rows(0)(2), Byte()))
+            Finally
+                Leave(opened)
+            End Try
+        End Using
     End Sub
 End Class
