@@ -2,7 +2,7 @@ Option Strict Off
 ''' <summary>
 ''' Help texts for the zonal master. Every address line is optional.
 ''' </summary>
-Public Class LDZonalMaster
+Partial Public Class LDZonalMaster
 
     Private chkCboEditFirmNo As String = " ( Required Field ) Firm Name . "
     Private ctxtZonalCode As String = " ( Required Field ) Zonal Code. "

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Column names for the zonal master, used exactly as stored.
 ''' </summary>
-Public Class LDZonalMaster
+Partial Public Class LDZonalMaster
 
     Dim ZONALCODE As String = "ZONAL_CODE"
 
