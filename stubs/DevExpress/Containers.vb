@@ -678,7 +678,18 @@ Namespace DevExpress.XtraTab
     Public Class XtraTabPage
         Inherits TabPage
         Public ReadOnly Property Appearance As New PageAppearance
-        Public Property PageVisible As Boolean = True
+        ''' <summary>A hidden page leaves the tab strip and comes back at its place among the visible pages.</summary>
+        Public Property PageVisible As Boolean
+            Get
+                Return _pageVisible
+            End Get
+            Set(value As Boolean)
+                _pageVisible = value
+                OwnerControl?.ShowPage(Me)
+            End Set
+        End Property
+        Private _pageVisible As Boolean = True
+        Friend OwnerControl As XtraTabControl
         Public Property PageEnabled As Boolean = True
         Public Property Tooltip As String
         Public Property Image As Image
@@ -701,7 +712,8 @@ Namespace DevExpress.XtraTab
         End Function
         Protected Overrides Sub InsertItem(index As Integer, p As XtraTabPage)
             MyBase.InsertItem(index, p)
-            Owner?.Pages.TabPages.Insert(index, p)
+            p.OwnerControl = Owner
+            Owner?.ShowPage(p)
         End Sub
         Protected Overrides Sub RemoveItem(index As Integer)
             Owner?.Pages.TabPages.Remove(Items(index))
@@ -826,6 +838,14 @@ Namespace DevExpress.XtraTab
         Public Property ShowHeaderFocus As DefaultBoolean
         Public Property TabPageWidth As Integer
         Public Property ToolTipController As ToolTipController
+        ''' <summary>Puts a page on the tab strip at its place among the visible pages, or takes it off when hidden.</summary>
+        Friend Sub ShowPage(p As XtraTabPage)
+            If Not p.PageVisible Then
+                Pages.TabPages.Remove(p)
+            ElseIf Not Pages.TabPages.Contains(p) Then
+                Pages.TabPages.Insert(TabPages.TakeWhile(Function(x) x IsNot p).Count(Function(x) x.PageVisible), p)
+            End If
+        End Sub
     End Class
 
     Public Enum TabMiddleClickFiringMode

@@ -60,6 +60,9 @@ Public Class ClientMasterTests
             Dim ld = Member(Of Control)(screen, "loUsrLDDetails")
             Assert.Same(Member(Of Control)(screen, "tablddetails"), ld.Parent)
             Assert.Same(ld, Member(Of Control)(ld, "ctxtldowncode").Parent.Parent)
+            ' The pages of other firms' details stay off the tab strip.
+            Assert.NotNull(Member(Of Control)(screen, "tbpagFatcaDetails").Parent)
+            Assert.Null(Member(Of Control)(screen, "tbpagStkHoldPg").Parent)
         Finally
             screen?.Close()
             menu.Close()
