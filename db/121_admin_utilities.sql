@@ -143,3 +143,44 @@ END $$;
 -- The FTP host (Company Parameter) that the screens send their files to: this machine; an FTP server on port
 -- 2121 that stores them in the import folder (/tmp/ccm/utl_file) completes the route.
 UPDATE zensatro.tblparameter SET chostname = 'ftp://127.0.0.1/', nportnumber = 2121, cloginuser = 'ccm', cloginpassword = 'ccm';
+
+-- frmwatermark: the report watermark it edits, stored as the file its print preview saves, with the user who stored it.
+CREATE TABLE zensatro.tblreportwatermark (
+    report bytea,
+    cupdatedby varchar(100)
+);
+
+-- frmMenuSec: the other program's parameter and user tables that its queries (TORVEDOR's getMenusec) read,
+-- the user list its F2 search shows, and its save, which reads the rights file (name, True/False, form, menu
+-- index, level, remarks; a last line 99) from the import folder and shows or hides those menu rows of the operator.
+CREATE TABLE zensatro.sydpara (tcvariables9 varchar(4000));
+CREATE TABLE zensatro.syduser (nuser_logname varchar(100), nuser_fname text);
+CREATE VIEW zensatro.vmv_user_info AS
+SELECT coperator AS userid, coperator AS username FROM zensatro.tbluserlevel;
+CREATE SCHEMA IF NOT EXISTS lpadmin;
+GRANT USAGE ON SCHEMA lpadmin TO PUBLIC;
+CREATE PROCEDURE lpadmin.lp_login_sec_bulkmenusec(OUT oresult varchar, imod_nmodid varchar, imenu_ref varchar,
+    iuser_rights varchar, istrfilename varchar, iuser_code varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[];
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), istrfilename) LOOP
+    CONTINUE WHEN array_length(r, 1) < 5;
+    UPDATE zensatro.tblmenu SET crestrict = CASE WHEN trim(r[2]) = 'True' THEN 'N' ELSE 'Y' END
+    WHERE upper(coperator) = upper(trim(iuser_rights)) AND nmenuindex = trim(r[4])::numeric;
+  END LOOP;
+  oresult := '99Menu Rights Saved Successfully';
+END $$;
+
+-- frmreleasenote: the release notes, per version (company 0000 for every company), with two seeded notes.
+CREATE TABLE zensatro.tblccmupdate (
+    ccompcd varchar(4),
+    nversionno numeric,
+    coption varchar(200),
+    cdescription varchar(4000),
+    ctype varchar(20),
+    ddate date
+);
+INSERT INTO zensatro.tblccmupdate (ccompcd, nversionno, coption, cdescription, ctype, ddate) VALUES
+('0000', 1001, 'Create User', 'Users are made with their roles and menu rights', 'New Change', DATE '2026-12-01'),
+('0000', 1002, 'Edit Watermark', 'The report watermark is kept in the database', 'New Change', DATE '2026-12-14');

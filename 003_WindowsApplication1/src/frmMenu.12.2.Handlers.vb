@@ -33,16 +33,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnurptutifatca_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutifatca.ItemClick
-        Call MainformDisplay()
-        ' A new report form is created per click, and this menu item is never disabled, so each
-        ' click opens another window.
-        Dim frm As New frmcomrpt
-        frm.MdiParent = Me
-        frm.pnMenuIndex = 31
-        frm.Show()
-    End Sub
-
     Private Sub mnuCDSLSubFamily_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLSubFamily.ItemClick
         Call MainformDisplay()
         FrmCDSLSubFamily.MdiParent = Me
@@ -94,13 +84,6 @@ Partial Public Class frmMenu
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
-    End Sub
-
-    Private Sub mnubravaNixsMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubravaNixsMaster.ItemClick
-        Call MainformDisplay()
-        FrmBravaNixsMaster.MdiParent = Me
-        FrmBravaNixsMaster.Show()
-        mnubravaNixsMaster.Enabled = False
     End Sub
 
     Private Sub mnuCDSLCourierMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLCourierMaster.ItemClick

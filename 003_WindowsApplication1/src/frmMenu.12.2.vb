@@ -17,6 +17,16 @@ Partial Public Class frmMenu
 #End Region
 
 #Region "Email functions"
+    Private Sub mnurptutifatca_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptutifatca.ItemClick
+        Call MainformDisplay()
+        ' A new report form is created per click, and this menu item is never disabled, so each
+        ' click opens another window.
+        Dim frm As New frmcomrpt
+        frm.MdiParent = Me
+        frm.pnMenuIndex = 31
+        frm.Show()
+    End Sub
+
     Private Sub frmemail()
         Try
             If InvokeRequired Then
@@ -160,6 +170,13 @@ Partial Public Class frmMenu
         mnuldDepositoryMast.Enabled = False
     End Sub
 
+
+    Private Sub mnubravaNixsMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubravaNixsMaster.ItemClick
+        Call MainformDisplay()
+        FrmBravaNixsMaster.MdiParent = Me
+        FrmBravaNixsMaster.Show()
+        mnubravaNixsMaster.Enabled = False
+    End Sub
     Private Sub mnuLdBackOfficeTerminal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdBackOfficeTerminal.ItemClick
         Call MainformDisplay()
         FrmLdBackOfficeTerminal.MdiParent = Me

@@ -22,12 +22,6 @@ Partial Public Class frmMenu
         mnuPOAmodification.Enabled = False
     End Sub
 
-    Private Sub mnuSTCIwmsReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSTCIwmsReport.ItemClick
-        frmSTCIwmsReport.MdiParent = Me
-        frmSTCIwmsReport.Show()
-        mnuSTCIwmsReport.Enabled = False
-    End Sub
-
     Private Sub mnuimpckycdata_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimpckycdata.ItemClick
         Dim pnAction As String = "IMPCKYCDATA"
         Dim pnReason As String = ""
@@ -119,12 +113,6 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "Import CVL KRA Details"
         frmImpData.Show()
         mnucvlkradetails.Enabled = False
-    End Sub
-
-    Private Sub mnuBrokSchemeMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokSchemeMaster.ItemClick
-        frmBrokschemeMaster.MdiParent = Me
-        frmBrokschemeMaster.Show()
-        mnuBrokSchemeMaster.Enabled = False
     End Sub
 
     Private Sub mnuJVfileExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJVfileExport.ItemClick
@@ -226,18 +214,6 @@ Partial Public Class frmMenu
         mnuRemisierDetails.Enabled = False
     End Sub
 
-    Private Sub mnuRptUtiUIDAuth_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUtiUIDAuth.ItemClick
-        ' A new frmRptAll is created on each click, so the item is never disabled and several of
-        ' these reports can be open side by side.
-        Dim ofrm As New frmRptAll
-        MainformDisplay()
-        ofrm.MdiParent = Me
-        ' frmRptAll is shared by several report items; pnMenuIndex is the only value that tells
-        ' the instances apart. It is set before Show.
-        ofrm.pnMenuIndex = 54
-        ofrm.Show()
-    End Sub
-
     Private Sub mnuNomineeDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNomineeDetails.ItemClick
         Dim pnAction As String = "NOMINEEDETAILUPDATION"
         Dim pnReason As String = ""
@@ -333,13 +309,6 @@ Partial Public Class frmMenu
         mnuImpNACHResponse.Enabled = False
     End Sub
 
-    Private Sub mnuDailyEmailDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDailyEmailDetails.ItemClick
-        MainformDisplay()
-        FrmEmailSending.MdiParent = Me
-        FrmEmailSending.Show()
-        mnuDailyEmailDetails.Enabled = False
-    End Sub
-
     Private Sub mnuDPSchemeDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDPSchemeDetails.ItemClick
         Dim pnAction As String = "IMPDPSCHEMEDET"
         Dim pnReason As String = ""
@@ -366,15 +335,6 @@ Partial Public Class frmMenu
         ' Show comes last here, after all four items are disabled. Every other handler shows the
         ' form first.
         frmComRptLet.Show()
-    End Sub
-
-    Private Sub mnuRptuserLoginDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptuserLoginDetails.ItemClick
-        ' This report handler skips the MainformDisplay call that the other frmRptAll handlers
-        ' make.
-        Dim ofrm As New frmRptAll
-        ofrm.MdiParent = Me
-        ofrm.pnMenuIndex = 34
-        ofrm.Show()
     End Sub
 
     Private Sub mnuBSEUCCExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBSEUCCExport.ItemClick
@@ -472,15 +432,6 @@ Partial Public Class frmMenu
         mnuSSLClientDetailsExport.Enabled = False
     End Sub
 
-    Private Sub mnuRptUTIBankStatus_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUTIBankStatus.ItemClick
-        ' New report instance per click, like the other frmRptAll items.
-        Dim ofrm As New frmRptAll
-        MainformDisplay()
-        ofrm.MdiParent = Me
-        ofrm.pnMenuIndex = 56
-        ofrm.Show()
-    End Sub
-
     Private Sub mnuImpUTIRelIDBankFile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpUTIRelIDBankFile.ItemClick
         Dim pnAction As String = "IMPRELBANKFILE"
         Dim pnReason As String = ""
@@ -492,12 +443,6 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "Import REL ID/Bank Status File"
         frmImpData.Show()
         mnuImpUTIRelIDBankFile.Enabled = False
-    End Sub
-
-    Private Sub mnuRptSSLMIS_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptSSLMIS.ItemClick
-        frmSSLMISReport.MdiParent = Me
-        frmSSLMISReport.Show()
-        mnuRptSSLMIS.Enabled = False
     End Sub
 
 End Class

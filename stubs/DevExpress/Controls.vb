@@ -69,6 +69,14 @@ Namespace DevExpress.XtraEditors
             MyBase.OnLoad(e)
             _loaded = True
         End Sub
+
+        ''' <summary>
+        ''' Mono's Form validates every child as it closes; WinForms validates the active control only, so a screen
+        ''' whose other editors hold a saved code or nothing still closes from its Exit.
+        ''' </summary>
+        Public Overrides Function ValidateChildren() As Boolean
+            Return Validate()
+        End Function
     End Class
 
     Public Class XtraUserControl
@@ -182,6 +190,8 @@ Namespace DevExpress.XtraEditors
             e.Graphics.FillRectangle(SystemBrushes.ControlLight, 0, 0, Width, 19)
             TextRenderer.DrawText(e.Graphics, Text, font, New Point(4, 3), color)
         End Sub
+        ''' <summary>The frame the group is drawn with; the stand-in draws every style as its plain frame.</summary>
+        Public Property GroupStyle As Global.DevExpress.Utils.GroupStyle
     End Class
 
     ''' <summary>A push button.</summary>
@@ -307,5 +317,14 @@ Namespace DevExpress.XtraEditors
         [Default]
         Panel
         Indicator
+    End Enum
+End Namespace
+
+Namespace DevExpress.XtraEditors
+    Public Enum FormBorderEffect
+        [Default]
+        None
+        Shadow
+        Glow
     End Enum
 End Namespace

@@ -822,6 +822,18 @@ Namespace DevExpress.XtraEditors
             Return EditValue
         End Function
 
+        ''' <summary>A text set by code picks the row that shows it, as choosing it from the list does.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+                Dim key = If(String.IsNullOrEmpty(value), Nothing, Properties.GetKeyValueByDisplayText(value))
+                If key IsNot Nothing Then EditValue = key
+            End Set
+        End Property
+
         ''' <summary>The data row of the current value.</summary>
         Public Function GetSelectedDataRow() As Object
             Return Properties.GetRowByKeyValue(EditValue)
@@ -918,11 +930,11 @@ Namespace DevExpress.XtraEditors
             Return String.Join(Properties.SeparatorChar & " ", Properties.Items.Where(Function(i) i.Checked).Select(Function(i) Convert.ToString(i.Value)))
         End Function
 
-        ''' <summary>Checks the items whose values the text names.</summary>
+        ''' <summary>Checks the items whose values, or the texts they show, the text names.</summary>
         Private Sub CheckFrom(value As Object)
             Dim names = Convert.ToString(value).Split(Properties.SeparatorChar).Select(Function(s) s.Trim()).ToList()
             For Each it In Properties.Items
-                it.Checked = names.Contains(Convert.ToString(it.Value).Trim())
+                it.Checked = names.Contains(Convert.ToString(it.Value).Trim()) OrElse names.Contains(it.ToString().Trim())
             Next
         End Sub
 
@@ -1047,7 +1059,8 @@ Namespace DevExpress.XtraEditors
 
         Public Overrides Property Text As String
             Get
-                Return Properties.Caption
+                ' A control's text is never Nothing (a window is made with it).
+                Return If(Properties.Caption, String.Empty)
             End Get
             Set(value As String)
                 Properties.Caption = value

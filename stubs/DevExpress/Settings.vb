@@ -105,6 +105,7 @@ Namespace DevExpress.XtraEditors.Controls
         Style14
         Style15
         Style16
+        Style3D
     End Enum
 
     Public Enum PopupBorderStyles
@@ -330,6 +331,13 @@ Namespace DevExpress.XtraPrinting
         SendXps
         ExportDocx
         SendDocx
+        Background
+        File
+        PageLayout
+        PageLayoutContinuous
+        PageLayoutFacing
+        StopPageBuilding
+        View
     End Enum
 End Namespace
 

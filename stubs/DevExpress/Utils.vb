@@ -855,3 +855,13 @@ Namespace DevExpress.Data.Linq
         End Sub
     End Class
 End Namespace
+
+Namespace DevExpress.Utils
+    Public Enum GroupStyle
+        [Default]
+        Title
+        Card
+        Light
+        Inherited
+    End Enum
+End Namespace

@@ -38,12 +38,12 @@ Public Class BranchTerminalTests
         Dim menu As New WindowsApplication1.frmMenu()
         Dim opened As Form = Nothing, wasShown As Boolean
         Dim shown = AnsweringYes(Sub()
-                                             menu.Show()
-                                             opened = OpenFromMenu(menu, item)
-                                             wasShown = opened IsNot Nothing AndAlso opened.Visible
-                                             If opened IsNot Nothing Then opened.Dispose()
-                                             menu.Hide()
-                                         End Sub)
+                                     menu.Show()
+                                     opened = OpenFromMenu(menu, item)
+                                     wasShown = opened IsNot Nothing AndAlso opened.Visible
+                                     If opened IsNot Nothing Then opened.Dispose()
+                                     menu.Hide()
+                                 End Sub)
         Assert.True(wasShown, String.Join(" | ", shown))
         Assert.Equal(screen, opened.GetType().Name)
     End Sub
@@ -71,9 +71,10 @@ Public Class BranchTerminalTests
 
     ''' <summary>Clicks the screen's toolbar button of that caption (LD_ToolBar names each button by it).</summary>
     Private Shared Sub Toolbar(screen As Form, name As String)
-        ' The framework screens (FrmCore) carry their toolbar in the menu bar control mnuBarAutomate.
-        Dim holder As Object = If(screen.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing, Field(Of Control)(screen, "mnuBarAutomate"), screen)
-        Dim bar = CType(holder.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(holder), DevExpress.XtraBars.BarManager)
+        ' The screen's own bar manager, or for the framework screens (FrmCore) the one of their menu bar control.
+        Dim holder As Object = If(screen.Controls.Find("mnuBarAutomate", True).FirstOrDefault(), screen)
+        Dim bar = holder.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Select(Function(f) TryCast(f.GetValue(holder), DevExpress.XtraBars.BarManager)).First(Function(b) b IsNot Nothing AndAlso b.Items.Count > 0)
         bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(b) b.Name = name).PerformClick()
         Application.DoEvents()
     End Sub
@@ -189,6 +190,279 @@ Public Class BranchTerminalTests
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("HO/Y", listed)
+    End Sub
+
+    ''' <summary>The back office terminal master saves a new terminal's codes for the chosen firm and lists it.</summary>
+    <Fact>
+    Public Sub BackOfficeTerminalIsSavedAndListed()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim terminals As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuLdBackOfficeTerminal")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmbFirmNumber").EditValue = "1"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leexchangeCode").EditValue = "NSE"
+                                     Field(Of Control)(screen, "cTxtTerminalNo").Text = "T0002"
+                                     Field(Of Control)(screen, "cTxtIncludeExcludeCode").Text = "INC01"
+                                     Field(Of Control)(screen, "cTxtJobbingClient").Text = "C0001"
+                                     Field(Of Control)(screen, "cTxtDeliveryCode").Text = "D0001"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeProductCategory").EditValue = 1D
+                                     Field(Of Control)(screen, "cTxtdelCharInCode").Text = "X"
+                                     Toolbar(screen, "Save")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwTerminalParam")
+                                     For r = 0 To grid.RowCount - 1
+                                         terminals.Add(CStr(grid.GetRowCellValue(r, "Terminal Code")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("T0002", terminals)
+    End Sub
+
+    ''' <summary>The CTCL terminal master activates a new CTCL id for the chosen firm, with its terminal, approved person and allotment details, and lists it when opened again.</summary>
+    <Fact>
+    Public Sub CtclTerminalIsActivatedAndListed()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim ids As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmbFirmNumber").EditValue = "1"
+                                     For Each box In {"cTxtLeasedLineID", "cTxtUserID", "cTxtAddress1", "cTxtAddress2", "cTxtAddress3", "cTxtContactPerson",
+                                                      "cTxtAPSName", "cTxtAPSFatherName", "cTxtAPSResidential", "cTxtAPSAdderess1", "cTxtAPSAddress2",
+                                                      "cTxtAPDPermanentAdd1", "cTxtPermanentAdd2", "cTxtAPDPermanentAdd3"}
+                                         Field(Of Control)(screen, box).Text = box.Substring(4).ToUpperInvariant()
+                                     Next
+                                     For Each city In {"cTxtAPSCity", "cTxtAPDPermCity"}
+                                         Field(Of Control)(screen, city).Text = "MUMBAI"
+                                     Next
+                                     For Each pin In {"cTxtPinCode", "cTxtAPDPincode", "cTxtAPDPermntPincode"}
+                                         Field(Of Control)(screen, pin).Text = "400001"
+                                     Next
+                                     Field(Of Control)(screen, "cTxtTelephone").Text = "02212345678"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeCity").EditValue = "MUMBAI"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeCTCLState").EditValue = "MAHARASHTRA"
+                                     Field(Of DevExpress.XtraEditors.DateEdit)(screen, "DtAPSDOF").DateTime = New Date(1980, 3, 5)
+                                     Field(Of Control)(screen, "cTxtODCtclNo").Text = "100000000000002"
+                                     Field(Of DevExpress.XtraEditors.DateEdit)(screen, "DtODAlloted").DateTime = New Date(2024, 4, 1)
+                                     Toolbar(screen, "Save")
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                     menu = New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCTCLTerminal")
+                                     For r = 0 To grid.RowCount - 1
+                                         ids.Add(CStr(grid.GetRowCellValue(r, "CTCL ID No")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("100000000000002", ids)
+    End Sub
+
+    ''' <summary>The L&amp;D branch master creates a branch for the ticked firm and lists it among the branches.</summary>
+    <Fact>
+    Public Sub BranchIsCreatedForTheTickedFirm()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim branches As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuldbranchmaster")
+                                     Toolbar(screen, "Add")
+                                     Field(Of Control)(screen, "ctxtbranchcode").Text = "FORT"
+                                     Field(Of Control)(screen, "ctxtbranchname").Text = "FORT BRANCH"
+                                     Field(Of Control)(screen, "ctxtbranchaddress1").Text = "1 MAIN ROAD"
+                                     Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldfirmname").SetRowCellValue(0, "SEL", 1)
+                                     Toolbar(screen, "Save")
+                                     Dim list = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldbranchdetails")
+                                     For r = 0 To list.RowCount - 1
+                                         branches.Add(CStr(list.GetRowCellValue(r, "BRANCHCODE")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("FORT", branches)
+    End Sub
+
+    ''' <summary>The CTCL terminal master saves a terminal with its replacing client code and product for the chosen firm and lists it.</summary>
+    <Fact>
+    Public Sub CtclTerminalCodeIsSavedAndListed()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim terminals As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuCTCLTermMast")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmboFirmNumber").EditValue = "1"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leexchange").EditValue = "NSE"
+                                     Field(Of Control)(screen, "cTxtTerminal").Text = "GT01"
+                                     Field(Of Control)(screen, "cTxtClientCodeBegning").Text = "A"
+                                     Field(Of Control)(screen, "cTXtReplaceClientCode").Text = "C0001"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeProductProduction").EditValue = 1D
+                                     Field(Of Control)(screen, "cTxtCTCLTerminalID").Text = "CTID0001"
+                                     Toolbar(screen, "Save")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCTCLTerminal")
+                                     For r = 0 To grid.RowCount - 1
+                                         terminals.Add(CStr(grid.GetRowCellValue(r, "Teminal")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("GT01", terminals)
+    End Sub
+
+    ''' <summary>The IP master's Excel button writes its list to the output folder; the file read back holds the addresses.</summary>
+    <Fact>
+    Public Sub IpListIsExportedToExcel()
+        LogIn()
+        Dim folder = CStr(GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcLocalOutPutFolder").GetValue(Nothing))
+        IO.Directory.CreateDirectory(folder.Replace("\", "/"))
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuIpMaster")
+                                     Toolbar(screen, "Excel")
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Dim message = shown.Single(Function(m) m.Contains("File Exported Successfully To : "))
+        Dim file = message.Substring(message.IndexOf(" : ") + 3).Replace("\", "/")
+        Dim text As New Text.StringBuilder
+        Using zip = IO.Compression.ZipFile.OpenRead(file)
+            For Each part In zip.Entries
+                Using reader As New IO.StreamReader(part.Open())
+                    text.Append(reader.ReadToEnd())
+                End Using
+            Next
+        End Using
+        Assert.Contains("10.0.0.1", text.ToString())
+    End Sub
+
+    ''' <summary>The NEAT terminal master registers a machine for the chosen firm and lists it.</summary>
+    <Fact>
+    Public Sub NeatTerminalIsRegistered()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim machines As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuNeatTerminalRegistration")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1"
+                                     Field(Of Control)(screen, "cTxtNeatTerminalMachine").Text = "NEATPC01"
+                                     Field(Of Control)(screen, "CmbSegment").Text = "Cash"
+                                     Field(Of Control)(screen, "cTxtTerminalID").Text = "NEAT0001"
+                                     Toolbar(screen, "Save")
+                                     Dim all = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVWAllData")
+                                     For r = 0 To all.RowCount - 1
+                                         machines.Add(CStr(all.GetRowCellValue(r, all.Columns(0))))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("NEATPC01", machines)
+    End Sub
+
+    ''' <summary>The IP master's Browse lists the addresses; the one picked is shown on the screen.</summary>
+    <Fact>
+    Public Sub BrowsedAddressIsShown()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shownAddress As String = Nothing
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               Dim browse = Application.OpenForms.OfType(Of WindowsApplication1.FrmCommonBrowse)().FirstOrDefault()
+                               If browse Is Nothing OrElse Not browse.Visible Then Return
+                               ' The user presses Enter on the first address listed.
+                               Dim grid = CType(browse.Controls.Find("grconBrowse", True).Single(), DevExpress.XtraGrid.GridControl)
+                               CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+                               Dim rows = grid.Controls.OfType(Of DataGridView)().Single()
+                               GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(rows, {New KeyEventArgs(Keys.Enter)})
+                           End Sub
+        t.Start()
+        Try
+            menu.Show()
+            Dim screen = OpenFromMenu(menu, "mnuIpMaster")
+            Field(Of Control)(screen, "ctxtIpAddress").Text = ""
+            Toolbar(screen, "Browse")
+            shownAddress = Field(Of Control)(screen, "ctxtIpAddress").Text
+            screen.Dispose()
+            menu.Hide()
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal("10.0.0.1", shownAddress)
+    End Sub
+
+    ''' <summary>Runs the control's own handler of that event (OnKeyDown, OnValidating, ...) as the user's key or leaving the box does.</summary>
+    Private Shared Sub Raise(box As Control, handler As String, e As EventArgs)
+        GetType(Control).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Branch activation: the user's branch and brokerage code ticked for its firm go to Sp_BranchActivation in the files
+    ''' the screen sends by FTP into the database's import folder, and are shown ticked when the user is loaded again.
+    ''' </summary>
+    <Fact>
+    Public Sub BranchActivationSavesTheTickedBranchesThroughItsFiles()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            LogIn()
+            Dim menu As New WindowsApplication1.frmMenu()
+            Dim branches As New List(Of String), brokerages As New List(Of String)
+            Dim shown = AnsweringYes(Sub()
+                                         menu.Show()
+                                         Dim screen = OpenFromMenu(menu, "mnubractivation")
+                                         For pass = 1 To 2
+                                             Dim user = Field(Of Control)(screen, "ctxtOperatorname")
+                                             user.Text = "BRANCHUSER"
+                                             Raise(user, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                             Raise(user, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                                             Dim branch = Field(Of Control)(screen, "ctxtBranchCode")
+                                             branch.Text = "HO"
+                                             Raise(branch, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                                             Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFirmDetail").SetRowCellValue(0, "NSEL", 1)
+                                             Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                             Dim branchGrid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBranchActivation")
+                                             Dim brokGrid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwuserbrokerage")
+                                             If pass = 1 Then
+                                                 ' The user ticks the branch HO and the jobbing code; the delivery code stays unticked.
+                                                 For r = 0 To branchGrid.RowCount - 1
+                                                     If CStr(branchGrid.GetRowCellValue(r, "CBRANCHCODE")) = "HO" Then branchGrid.SetRowCellValue(r, "CALLOWDPLOGIN", "Y")
+                                                 Next
+                                                 For r = 0 To brokGrid.RowCount - 1
+                                                     If CStr(brokGrid.GetRowCellValue(r, "CBROKCODE")) = "JOB01" Then brokGrid.SetRowCellValue(r, "CALLOWBROK", 1)
+                                                 Next
+                                                 Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick()
+                                             Else
+                                                 For r = 0 To branchGrid.RowCount - 1
+                                                     branches.Add(branchGrid.GetRowCellValue(r, "CBRANCHCODE") & "/" & branchGrid.GetRowCellValue(r, "CALLOWDPLOGIN"))
+                                                 Next
+                                                 For r = 0 To brokGrid.RowCount - 1
+                                                     brokerages.Add(brokGrid.GetRowCellValue(r, "CBROKCODE") & "/" & CInt(brokGrid.GetRowCellValue(r, "CALLOWBROK")))
+                                                 Next
+                                             End If
+                                         Next
+                                         screen.Dispose()
+                                         menu.Hide()
+                                     End Sub)
+            Assert.True(shown.Any(Function(m) m.EndsWith("::Branch Activation Saved Successfully")), String.Join(vbLf, shown))
+            Assert.Equal(3, ftp.Received.Count)
+            Assert.Contains("HO/Y", branches)
+            Assert.Contains("JOB01/1", brokerages)
+            Assert.Contains("DEL01/0", brokerages)
+        End Using
     End Sub
 
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
