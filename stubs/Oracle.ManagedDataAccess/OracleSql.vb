@@ -1,6 +1,6 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
-' project's SQL needs: ":name" binds, "(+)" outer joins, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
+' project's SQL needs: ":name" binds, "(+)" outer joins, '' as a DECODE default or a selected column is NULL, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
 ' (every link points at this database: table@link names the table in the schema of the link's user, user_db_links) and the names of packaged procedures. String
 ' literals, quoted names and comments are left as they are.
 Imports System.Text
@@ -37,6 +37,11 @@ Namespace Oracle.ManagedDataAccess.Client
         Private ReadOnly AndWord As New Regex("\bAND\b", RegexOptions.IgnoreCase)
         Private ReadOnly BetweenWord As New Regex("\bBETWEEN\b", RegexOptions.IgnoreCase)
         Private ReadOnly Comma As New Regex(",")
+        ''' <summary>A literal given as DECODE's default (its last argument) or selected as a column ('' AS name): an
+        ''' empty one is NULL, as Oracle takes ''.</summary>
+        Private ReadOnly EmptyValues As Regex() = {
+            New Regex("(\bDECODE\s*\([^()]*(?:\([^()]*\)[^()]*)*,\s*)" & ChrW(1) & "(\d+)" & ChrW(2) & "(?=\s*\))", RegexOptions.IgnoreCase),
+            New Regex("()" & ChrW(1) & "(\d+)" & ChrW(2) & "(?=\s+AS\b)", RegexOptions.IgnoreCase)}
 
         ''' <summary>
         ''' A procedure name as PostgreSQL holds it: owner.package.procedure becomes package.procedure
@@ -79,6 +84,9 @@ Namespace Oracle.ManagedDataAccess.Client
         Function Translate(sql As String, bindTo As Func(Of String, Integer, String)) As String
             Dim literals As New List(Of String)
             Dim code = Mask(If(sql, ""), literals)
+            For Each empty In EmptyValues
+                code = empty.Replace(code, Function(m) If(literals(CInt(m.Groups(2).Value)) = "''", m.Groups(1).Value & "NULL", m.Value))
+            Next
             code = LinkedName.Replace(code, Function(m) If(Links IsNot Nothing AndAlso Links.ContainsKey(m.Groups(2).Value), Links(m.Groups(2).Value) & "." & m.Groups(1).Value, m.Value))
             code = OuterJoins(code)
             For Each rw In Rewrites
@@ -179,11 +187,11 @@ Namespace Oracle.ManagedDataAccess.Client
                 If(rest.Count = 0, "1 = 1", String.Join(" AND ", rest)) & " " & query.Substring(whereEndsAt)
         End Function
 
-        ''' <summary>The name a FROM item is known by: its alias, else its table name without the owner.</summary>
+        ''' <summary>The name a FROM item is known by: its alias, else its table name without the owner and link.</summary>
         Private Function TableAlias(item As String) As String
             Dim tokens = item.Split({" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
             If tokens.Length >= 2 Then Return tokens(tokens.Length - 1)
-            Return item.Substring(item.LastIndexOf("."c) + 1)
+            Return item.Substring(item.LastIndexOf("."c) + 1).Split("@"c)(0)
         End Function
 
         ''' <summary>The conditions joined by AND at the top level (the AND of a BETWEEN stays with it).</summary>

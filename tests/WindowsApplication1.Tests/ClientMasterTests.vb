@@ -69,19 +69,52 @@ Public Class ClientMasterTests
         End Try
     End Sub
 
+    ''' <summary>Clicks the screen's toolbar button with this name (LDToolBar's buttons on its BarManager).</summary>
+    Private Shared Sub Toolbar(screen As Form, name As String)
+        Dim manager = Member(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
+        manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
+    End Sub
+
+    ''' <summary>View NSDL MultiDP Record shows the first migrated NSDL account (db/122_client_master.sql); Browse
+    ''' finds the other; Edit and Save correct its address: the record goes by FTP into the import folder, where
+    ''' sp_savensdlmultidp reads it back into the account, and the screen shows it again. Exit closes the screen.</summary>
     <Fact>
-    Public Sub NsdlMultiDpRecordsOpenFromTheirMenuItem()
-        LogIn()
-        Dim menu As New WindowsApplication1.frmMenu()
-        Dim shown As List(Of String) = Nothing
-        Dim screen = OpenFromMenu(menu, "mnuViewNSDLMultiDPRec", shown)
-        Try
-            Assert.Equal("frmShowMultiDPNSDL", screen.GetType().Name)
-            Assert.True(screen.Visible)
-        Finally
-            screen?.Close()
-            menu.Close()
-        End Try
+    Public Sub NsdlMultiDpRecordIsFoundCorrectedAndSaved()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            LogIn()
+            Dim menu As New WindowsApplication1.frmMenu()
+            Dim shown As List(Of String) = Nothing
+            Dim screen As Form = Nothing
+            shown = OtherMastersTests.Doing(Sub()
+                                                menu.Show()
+                                                Member(Of DevExpress.XtraBars.BarItem)(menu, "mnuViewNSDLMultiDPRec").PerformClick()
+                                                Application.DoEvents()
+                                                screen = menu.MdiChildren.Single()
+                                            End Sub)
+            Try
+                Assert.Equal("frmShowMultiDPNSDL", screen.GetType().Name)
+                Assert.Empty(shown)
+                Assert.Equal("10000001", Member(Of Control)(screen, "ctxtNsdlBoId").Text)
+                Assert.Equal("ASHA RAO", Member(Of Control)(screen, "ctxtClientName").Text)
+                OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:="10000002")
+                Assert.Equal("VIKRAM SETH", Member(Of Control)(screen, "ctxtClientName").Text)
+                Dim nsdl = Member(Of Control)(screen, "UsrNSDLDetails1")
+                Dim address = Member(Of Control)(nsdl, "ctxtnsdladdress1")
+                Assert.Equal("4 PARK STREET", address.Text)
+                OtherMastersTests.Doing(Sub() Toolbar(screen, "Edit"))
+                address.Text = "9 LAKE ROAD"
+                shown = OtherMastersTests.Doing(Sub() Toolbar(screen, "Save"))
+                Assert.Equal({"Do You Want To Save", "Record of client 10000002 Saved Successfully"}, shown)
+                Assert.Single(ftp.Received)
+                address.Text = ""
+                OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:="10000002")
+                Assert.Equal("9 LAKE ROAD", address.Text)
+            Finally
+                OtherMastersTests.Doing(Sub() Toolbar(screen, "Exit"))
+                menu.Close()
+            End Try
+            Assert.False(screen.Visible)
+        End Using
     End Sub
 
     ''' <summary>The PAN check of the KRA tab (generalmodule.pancheckwithAPI) under the HO login: with no PAN-service

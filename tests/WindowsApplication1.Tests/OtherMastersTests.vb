@@ -25,7 +25,7 @@ Public Class OtherMastersTests
     ''' Does one step as the user does and answers each window it opens: a message box with <paramref name="answer"/>
     ''' (its text is kept), the browse window by double-clicking the row whose first cell is <paramref name="pick"/>.
     ''' </summary>
-    Private Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
+    Friend Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()

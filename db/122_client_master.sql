@@ -1,0 +1,76 @@
+-- Client master (client screen groups A1-client-master and A1-client-master-tabs): the NSDL accounts migrated
+-- from another depository system that View NSDL MultiDP Record (frmShowMultiDPNSDL) shows and corrects, the
+-- NSDL depository's lookups it joins over CMNSDLLINK (schema dpnsdl), and the procedure its Save calls.
+
+-- One migrated NSDL account: the fields of the migration record as they came in (cimp_values1 ...
+-- cimp_values95, by position), its dates and flags.
+CREATE TABLE zensatro.tblnsdlmigration (
+    cdpid varchar(8),
+    ddateofbirth date, dopeningdate date, dclosingdate date, drbidate date, dminnomdob date,
+    ddobsecondholder date, ddobthirdholder date,
+    cbsda varchar(1), crgess varchar(1), cautopledgeindicator varchar(1), cestatementflag varchar(1),
+    cemailidfamilyflag varchar(1), cmobilenumberfamilyflag varchar(1), csaral varchar(1),
+    cproofofaddresssubmitted varchar(1), cpositiveconfirmation varchar(1), cfirstholderreceiveannualrpt varchar(1),
+    csecondholderreceiveannualrpt varchar(1), cthirdholderreceiveannualrpt varchar(1),
+    cshemailidfamilyflag varchar(1), cshmobilenumberfamilyflag varchar(1),
+    cthemailidfamilyflag varchar(1), cthmobilenumberfamilyflag varchar(1),
+    cmodificationclosurereason varchar(10)
+);
+DO $$
+BEGIN
+  FOR i IN 1..95 LOOP
+    EXECUTE format('ALTER TABLE zensatro.tblnsdlmigration ADD COLUMN cimp_values%s varchar(200)', i);
+  END LOOP;
+END $$;
+
+CREATE TABLE dpnsdl.tbldpstatuslookup (cdpstatus varchar(2), cdpstatusdescription varchar(50));
+CREATE TABLE dpnsdl.tblcustomeroccupationlookup (ncustomeroccupation numeric, ccustomeroccupationtype varchar(50));
+CREATE TABLE dpnsdl.tblcustomerstatuslookup (ncustomerstatuscode varchar(2), ccustomerstatus varchar(50));
+CREATE TABLE dpnsdl.tblcustomersubstatuslookup (ncustomerstatuscode varchar(2), ncustomersubstatuscode varchar(4),
+    ccustomerstatus varchar(50));
+CREATE TABLE dpnsdl.tblcustomercategorylookup (ncustomercategorycode varchar(2), ccustomercategory varchar(50));
+CREATE TABLE dpnsdl.tblbankaccounttypelookup (nbankaccounttype numeric, cbankaccounttypedesc varchar(50));
+
+INSERT INTO dpnsdl.tbldpstatuslookup (cdpstatus, cdpstatusdescription) VALUES ('A', 'Active'), ('C', 'Closed');
+INSERT INTO dpnsdl.tblcustomeroccupationlookup (ncustomeroccupation, ccustomeroccupationtype) VALUES (1, 'Service'), (2, 'Business');
+INSERT INTO dpnsdl.tblcustomerstatuslookup (ncustomerstatuscode, ccustomerstatus) VALUES ('1', 'Resident'), ('2', 'NRI');
+INSERT INTO dpnsdl.tblcustomersubstatuslookup (ncustomerstatuscode, ncustomersubstatuscode, ccustomerstatus)
+VALUES ('1', '1', 'Ordinary'), ('2', '21', 'Repatriable');
+INSERT INTO dpnsdl.tblcustomercategorylookup (ncustomercategorycode, ccustomercategory) VALUES ('1', 'Beneficial Owner');
+INSERT INTO dpnsdl.tblbankaccounttypelookup (nbankaccounttype, cbankaccounttypedesc) VALUES (10, 'Savings'), (11, 'Current');
+
+-- Two migrated accounts (positions: 1 batch, 2 record number, 3 branch, 4 client id, 5 status, 6 sub-status,
+-- 7 short name, 8 category, 9 occupation, 10 name, 13-17 address and pin, 28 PAN, 43 bank account type,
+-- 44 bank name, 55 DP status, 74 bank account number, 75 e-mail, 76 mobile).
+INSERT INTO zensatro.tblnsdlmigration (cdpid, ddateofbirth, dopeningdate, cimp_values1, cimp_values2, cimp_values3,
+    cimp_values4, cimp_values5, cimp_values6, cimp_values7, cimp_values8, cimp_values9, cimp_values10,
+    cimp_values13, cimp_values14, cimp_values16, cimp_values17, cimp_values28, cimp_values43, cimp_values44,
+    cimp_values55, cimp_values74, cimp_values75, cimp_values76, cmodificationclosurereason)
+VALUES ('IN300001', '1980-05-01', '2020-01-15', 'B1', '1', 'HO', '10000001', '1', '1', 'ASHAR', '1', '1',
+        'ASHA RAO', '12 MG ROAD', 'FORT', 'MUMBAI', '400001', 'ABCPR1234A', '10', 'STATE BANK', 'A', '1234567890',
+        'asha@example.com', '9800000001', '0'),
+       ('IN300001', '1975-11-20', '2019-06-01', 'B1', '2', 'HO', '10000002', '2', '21', 'VIKRAMS', '1', '2',
+        'VIKRAM SETH', '4 PARK STREET', '', 'KOLKATA', '700016', 'ABCPS5678B', '11', 'CANARA BANK', 'A', '5550001111',
+        'vikram@example.com', '9800000002', '0');
+
+-- frmShowMultiDPNSDL's Save: the corrected record (fields at the positions of the migration record, each
+-- ending in "|", then a line "|||||") was sent by FTP into the import folder; its fields that the screen
+-- shows at the same position go back into the account's row. Answers "99" and a message when done.
+CREATE PROCEDURE zensatro.sp_savensdlmultidp(OUT oresult varchar, icrecordno varchar, icclientboid varchar,
+    icfilename varchar, icfiledirectory varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  f text[];
+  n int;
+BEGIN
+  f := string_to_array(split_part(pg_read_file(rtrim(icfiledirectory, '/') || '/' || icfilename), E'\n', 1), '|');
+  IF NOT EXISTS (SELECT 1 FROM zensatro.tblnsdlmigration WHERE cimp_values4 = icclientboid AND cimp_values2 = icrecordno) THEN
+    oresult := '01No migrated record ' || coalesce(icrecordno, '') || ' for client ' || coalesce(icclientboid, ''); RETURN;
+  END IF;
+  FOREACH n IN ARRAY ARRAY[3, 5, 6, 7, 8, 9, 10, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24, 25, 27, 29, 30,
+      31, 32, 34, 35, 36, 37, 38, 39, 41, 42, 43, 44, 45, 46, 47, 48, 49, 50, 51, 53, 54, 56] LOOP
+    EXECUTE format('UPDATE zensatro.tblnsdlmigration SET cimp_values%s = $1 WHERE cimp_values4 = $2 AND cimp_values2 = $3', n)
+      USING f[n], icclientboid, icrecordno;
+  END LOOP;
+  oresult := '99Record of client ' || icclientboid || ' Saved Successfully';
+END $$;
