@@ -117,6 +117,26 @@ Public Class ClientMasterTests
         End Using
     End Sub
 
+    ''' <summary>Escape during an edit of an NSDL MultiDP record asks to clear the form; Yes shows the saved record again.</summary>
+    <Fact>
+    Public Sub NsdlMultiDpEscapeDropsTheEdit()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "mnuViewNSDLMultiDPRec", shown)
+        Try
+            Dim address = Member(Of Control)(Member(Of Control)(screen, "UsrNSDLDetails1"), "ctxtnsdladdress1")
+            OtherMastersTests.Doing(Sub() Toolbar(screen, "Edit"))
+            address.Text = "ANOTHER ROAD"
+            Dim escape = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Assert.Equal({"Clear Form Details"}, OtherMastersTests.Doing(Sub() escape.Invoke(screen, {New KeyEventArgs(Keys.Escape)})))
+            Assert.Equal("12 MG ROAD", address.Text)
+        Finally
+            OtherMastersTests.Doing(Sub() Toolbar(screen, "Exit"))
+            menu.Close()
+        End Try
+    End Sub
+
     ''' <summary>The PAN check of the KRA tab (generalmodule.pancheckwithAPI) under the HO login: with no PAN-service
     ''' certificate set up (no password, so it looks in the certificate store by serial number), it stops before any
     ''' request, shows its own failure and answers False.</summary>
