@@ -83,3 +83,17 @@ BEGIN
   VALUES (now(), upper(session_user), icoptionname, iceventname, icmenuname, icversionno);
   oresult := '99';
 END $$;
+
+-- The client-wise audit (frmauditqueryclient): the audited fields of TBLAUDITFIELDS name the audit table and its old
+-- and new columns; each audit row keeps one change of a client with its date, user and machine.
+CREATE TABLE IF NOT EXISTS zensatro.tblauditfields (cprogramselected varchar(4000), ccolumncaption varchar(4000),
+    ctablename varchar(4000), coldcolumnname varchar(4000), cnewcolumnname varchar(4000), cdatatype varchar(4000),
+    cselect varchar(1));
+CREATE TABLE IF NOT EXISTS zensatro.tblauditclmast (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblauditclmast ADD COLUMN IF NOT EXISTS coldclientname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnewclientname varchar(4000), ADD COLUMN IF NOT EXISTS dmoddate timestamp,
+    ADD COLUMN IF NOT EXISTS cusername varchar(4000), ADD COLUMN IF NOT EXISTS cmachineip varchar(4000);
+INSERT INTO zensatro.tblauditfields (cprogramselected, ccolumncaption, ctablename, coldcolumnname, cnewcolumnname,
+    cdatatype, cselect) VALUES ('LD', 'Client Name', 'TBLAUDITCLMAST', 'COLDCLIENTNAME', 'CNEWCLIENTNAME', 'C', 'Y');
+INSERT INTO zensatro.tblauditclmast (ncommonclientnumber, coldclientname, cnewclientname, dmoddate, cusername,
+    cmachineip) VALUES (2, 'VIKRAM DESSAI', 'VIKRAM DESAI', now(), 'CCMADMIN', '127.0.0.1');

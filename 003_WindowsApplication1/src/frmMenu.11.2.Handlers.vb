@@ -118,13 +118,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnuAuditDetails_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAuditDetails.ItemClick
-        Call MainformDisplay()
-        frmauditqueryclient.MdiParent = Me
-        frmauditqueryclient.Show()
-        mnuAuditDetails.Enabled = False
-    End Sub
-
     Private Sub mnuImpdpb9_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpdpb9.ItemClick
         Dim lcmenuname As String = "Importcdsldpb9"
         Dim lcformName As String = "BO Details DPS9"

@@ -339,4 +339,11 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+    Private Sub mnuAuditDetails_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAuditDetails.ItemClick
+        Call MainformDisplay()
+        frmauditqueryclient.MdiParent = Me
+        frmauditqueryclient.Show()
+        mnuAuditDetails.Enabled = False
+    End Sub
+
 End Class

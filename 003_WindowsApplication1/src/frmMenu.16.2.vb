@@ -120,4 +120,14 @@ Partial Public Class frmMenu
         mnuNormalDeviceBrok.Enabled = False
     End Sub
 
+    Private Sub RptClientWiseAudit_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles RptClientWiseAudit.ItemClick
+        ' Reading members of the default instance creates the form if needed. The flag and the
+        ' date panel's visibility are therefore set before the form is shown.
+        frmauditqueryclient.MdiParent = Me
+        frmauditqueryclient.calledfrmseparatemenu = True
+        frmauditqueryclient.Pnldate.Visible = True
+        frmauditqueryclient.Show()
+        RptClientWiseAudit.Enabled = False
+    End Sub
+
 End Class

@@ -183,12 +183,29 @@ Public Class ReportsTests
     <Theory>
     <InlineData("mnuRptBrokReduction", GetType(WindowsApplication1.FrmBrokRedemReport))>
     <InlineData("mnuRptAccountSummary", GetType(WindowsApplication1.frmRptAccountSummary))>
+    <InlineData("mnuAuditDetails", GetType(WindowsApplication1.frmauditqueryclient))>
     Public Sub ReportScreenOpensForItsMenuItem(item As String, screen As Type)
         Using menu = LoggedInMenu()
             Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
             Application.DoEvents()
             Assert.Contains(menu.MdiChildren, Function(f) f.GetType() Is screen AndAlso f.Visible)
             Assert.Empty(shown)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub ClientWiseAuditListsAClientsChangesAndExportsThem()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmauditqueryclient)(menu, "RptClientWiseAudit")
+            CType(Member(screen, "ctxtClientCode"), DevExpress.XtraEditors.TextEdit).Text = "C0002"
+            ' Refresh lists the client's audited fields (TBLAUDITFIELDS) and the changes their audit table holds.
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
+            Dim audit = CType(Member(screen, "grvwAuditDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal(1, audit.RowCount)
+            Assert.Equal("Client Name", audit.GetRowCellValue(0, "FIELDNAME"))
+            Assert.Equal("VIKRAM DESSAI", audit.GetRowCellValue(0, "OLDVALUE"))
+            Assert.Equal("VIKRAM DESAI", audit.GetRowCellValue(0, "NEWVALUE"))
+            Dim exported = ShownRows(Sub() Run(screen, "cmdExcel_Click", screen, EventArgs.Empty))
+            Assert.Contains(exported, Function(l) l.Contains("VIKRAM DESSAI") AndAlso l.Contains("CCMADMIN"))
         End Using
     End Sub
 End Class
