@@ -1154,6 +1154,22 @@ Partial Public Class frmRptAccountSummary
     Friend WithEvents lblTotal As New DevExpress.XtraEditors.LabelControl
 End Class
 
+Partial Public Class frmAuditLDReports
+    ''' <summary>The fields of the container and the two group boxes that frmAuditLDReports.Designer.vb lays out and
+    ''' frmAuditLDReports.2.Designer.vb does not declare.</summary>
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents gbAccountingDate As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+End Class
+
+Partial Friend Class FrmAuditLdReports_Helper
+    ''' <summary>The query of the report's grid, which FillGridDetails asks for under this name: the helper's own
+    ''' GetDataQuery (FillOwnCode_Query reads the same query).</summary>
+    Friend Function FillGridDetails_Query() As String
+        Return GetDataQuery()
+    End Function
+End Class
+
 
 Namespace My.Resources
     ''' <summary>The account summary's font names, read by name from the resource set, which lacks them.</summary>

@@ -182,14 +182,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnuldclbrokreport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokreport.ItemClick
-        Dim lcfrm As New frmAuditLDReports
-        lcfrm.MdiParent = Me
-        lcfrm.mcoption = "LDClient"
-        lcfrm.Show()
-        mnuldclbrokreport.Enabled = False
-    End Sub
-
     Private Sub mnuldclbrokchange_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokchange.ItemClick
         Dim lcmenuname As String = "ClientBrokMaker"
         Dim lcformName As String = "Client Brokerage Slab Maker"

@@ -346,4 +346,12 @@ Partial Public Class frmMenu
         mnuAuditDetails.Enabled = False
     End Sub
 
+    Private Sub mnuldclbrokreport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokreport.ItemClick
+        Dim lcfrm As New frmAuditLDReports
+        lcfrm.MdiParent = Me
+        lcfrm.mcoption = "LDClient"
+        lcfrm.Show()
+        mnuldclbrokreport.Enabled = False
+    End Sub
+
 End Class

@@ -27,14 +27,6 @@ Partial Public Class frmMenu
         mnuEditClCode.Enabled = False
     End Sub
 
-    Private Sub mnuClmastaudittrailreport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles RptClientMasterAudittrail.ItemClick
-        Dim lfrm = New frmAuditLDReports
-        ' mcoption is set to an empty string before Show.
-        lfrm.mcoption = ""
-        lfrm.MdiParent = Me
-        lfrm.Show()
-    End Sub
-
     Private Sub mnuFormtrackerfordispatch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerfordispatch.ItemClick
 
         MainformDisplay()

@@ -872,6 +872,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property DisplayText As String
         Public Property ImageIndex As Integer
         Public Property ImageCollection As Object
+        ''' <summary>True where the cell drawn is a data row's indicator (not the header's or a group's).</summary>
+        Public Property IsRowIndicator As Boolean
     End Class
 
     ''' <summary>The context menu a grid is about to show; handlers may fill or cancel it.</summary>

@@ -184,6 +184,8 @@ Public Class ReportsTests
     <InlineData("mnuRptBrokReduction", GetType(WindowsApplication1.FrmBrokRedemReport))>
     <InlineData("mnuRptAccountSummary", GetType(WindowsApplication1.frmRptAccountSummary))>
     <InlineData("mnuAuditDetails", GetType(WindowsApplication1.frmauditqueryclient))>
+    <InlineData("RptClientMasterAudittrail", GetType(WindowsApplication1.frmAuditLDReports))>
+    <InlineData("mnuldclbrokreport", GetType(WindowsApplication1.frmAuditLDReports))>
     Public Sub ReportScreenOpensForItsMenuItem(item As String, screen As Type)
         Using menu = LoggedInMenu()
             Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
