@@ -339,4 +339,50 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+    Private Sub mnuAuditDetails_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAuditDetails.ItemClick
+        Call MainformDisplay()
+        frmauditqueryclient.MdiParent = Me
+        frmauditqueryclient.Show()
+        mnuAuditDetails.Enabled = False
+    End Sub
+
+    Private Sub mnuldclbrokreport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokreport.ItemClick
+        Dim lcfrm As New frmAuditLDReports
+        lcfrm.MdiParent = Me
+        lcfrm.mcoption = "LDClient"
+        lcfrm.Show()
+        mnuldclbrokreport.Enabled = False
+    End Sub
+
+
+    Private Sub mnuexchangecreation_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuexchangecreation.ItemClick
+        Call MainformDisplay()
+        FrmLdExchangeCreation.MdiParent = Me
+        FrmLdExchangeCreation.Show()
+        mnuexchangecreation.Enabled = False
+    End Sub
+
+    Private Sub mnubooktypesetup_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubooktypesetup.ItemClick
+        Call MainformDisplay()
+        FrmLdBookTypeSetup.MdiParent = Me
+        FrmLdBookTypeSetup.Show()
+        mnubooktypesetup.Enabled = False
+    End Sub
+
+    Private Sub mnuldsubgrpmaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldsubgrpmaster.ItemClick
+        Dim lcmenuname As String = "LdSubgroup"
+        Dim lcformName As String = "LD Subgroup"
+        Dim lcview As Boolean
+
+        lcview = CheckRole(lcmenuname, lcformName)
+        If lcview = False Then
+            Exit Sub
+        Else
+            Call MainformDisplay()
+            frmLdSubgroupmaster.MdiParent = Me
+            frmLdSubgroupmaster.Show()
+            mnuldsubgrpmaster.Enabled = False
+        End If
+    End Sub
+
 End Class

@@ -179,8 +179,7 @@ Namespace DevExpress.XtraEditors
             If link IsNot Nothing Then Process.Start(Convert.ToString(link))
         End Sub
 
-        ''' <summary>Raises OpenLink; an unhandled link is started as a process, and one that names no program,
-        ''' file or address (a caption such as "Refresh") opens nothing.</summary>
+        ''' <summary>Raises OpenLink; an unhandled link is started as a process, and a caption that names none ("Refresh") opens nothing.</summary>
         Public Sub ShowLink()
             Dim e As New OpenLinkEventArgs(EditValue)
             RaiseEvent OpenLink(Me, e)
