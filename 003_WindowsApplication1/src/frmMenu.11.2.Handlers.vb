@@ -104,13 +104,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnuAuditDetails_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAuditDetails.ItemClick
-        Call MainformDisplay()
-        frmauditqueryclient.MdiParent = Me
-        frmauditqueryclient.Show()
-        mnuAuditDetails.Enabled = False
-    End Sub
-
     Private Sub mnuImpdpb9_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpdpb9.ItemClick
         Dim lcmenuname As String = "Importcdsldpb9"
         Dim lcformName As String = "BO Details DPS9"
@@ -173,14 +166,6 @@ Partial Public Class frmMenu
             FrmBrokerageSlabTransmit.Show()
             mnucltransmitbrokmodification.Enabled = False
         End If
-    End Sub
-
-    Private Sub mnuldclbrokreport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokreport.ItemClick
-        Dim lcfrm As New frmAuditLDReports
-        lcfrm.MdiParent = Me
-        lcfrm.mcoption = "LDClient"
-        lcfrm.Show()
-        mnuldclbrokreport.Enabled = False
     End Sub
 
     Private Sub mnuldclbrokchange_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokchange.ItemClick

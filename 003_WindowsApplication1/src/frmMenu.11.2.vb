@@ -339,6 +339,21 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+    Private Sub mnuAuditDetails_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAuditDetails.ItemClick
+        Call MainformDisplay()
+        frmauditqueryclient.MdiParent = Me
+        frmauditqueryclient.Show()
+        mnuAuditDetails.Enabled = False
+    End Sub
+
+    Private Sub mnuldclbrokreport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokreport.ItemClick
+        Dim lcfrm As New frmAuditLDReports
+        lcfrm.MdiParent = Me
+        lcfrm.mcoption = "LDClient"
+        lcfrm.Show()
+        mnuldclbrokreport.Enabled = False
+    End Sub
+
 
     Private Sub mnuexchangecreation_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuexchangecreation.ItemClick
         Call MainformDisplay()

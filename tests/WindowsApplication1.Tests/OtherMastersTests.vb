@@ -7,11 +7,18 @@ Public Class OtherMastersTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase
     Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
 
-    ''' <summary>Logs in as frmLogin does and gives frmMenu, the default instance the screens name.</summary>
-    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+    ''' <summary>
+    ''' Logs in as frmLogin does (a Branch login as frmMenu's relogin brings its type, through gLoginType) and gives
+    ''' frmMenu, the default instance the screens name.
+    ''' </summary>
+    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            LoginTests.Answering(Sub()
+                                     ok = login.OnLoginLoad()
+                                     Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
+                                     ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                 End Sub)
             Assert.True(ok)
         End Using
         Dim forms = Program.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Any).GetValue(Nothing)
@@ -25,7 +32,7 @@ Public Class OtherMastersTests
     ''' Does one step as the user does and answers each window it opens: a message box with <paramref name="answer"/>
     ''' (its text is kept), the browse window by double-clicking the row whose first cell is <paramref name="pick"/>.
     ''' </summary>
-    Private Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
+    Friend Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing, Optional file As String = Nothing) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
@@ -54,6 +61,13 @@ Public Class OtherMastersTests
                                            Next
                                        Next
                                        f.Close()
+                                   ElseIf file IsNot Nothing AndAlso f.GetType().FullName.EndsWith("CommonDialog+DialogForm") Then
+                                       ' The open-file window: the user types the file's path and clicks Open.
+                                       shown.Add(f.Text)
+                                       Dim all = Descendants(f).ToList()
+                                       all.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                       all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")?.PerformClick()
+                                       If f.Visible Then f.Close()
                                    Else
                                        shown.Add(f.Text)
                                        f.Close()
@@ -68,6 +82,15 @@ Public Class OtherMastersTests
             t.Stop()
         End Try
         Return shown
+    End Function
+
+    Private Shared Iterator Function Descendants(parent As Control) As IEnumerable(Of Control)
+        For Each child As Control In parent.Controls
+            Yield child
+            For Each inner In Descendants(child)
+                Yield inner
+            Next
+        Next
     End Function
 
     Private Shared Function Member(screen As Form, name As String) As Object
@@ -100,8 +123,8 @@ Public Class OtherMastersTests
     End Function
 
     ''' <summary>Opens the screen from its menu item as the user does; gives the screen and the menu item.</summary>
-    Private Shared Function Opened(item As String, screenName As String) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
-        Dim menu = LoggedInMenu()
+    Private Shared Function Opened(item As String, screenName As String, Optional branch As Boolean = False) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
+        Dim menu = LoggedInMenu(branch)
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
         Doing(Sub() button.PerformClick())
         Return (menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed), button)
@@ -200,11 +223,42 @@ Public Class OtherMastersTests
     End Sub
 
     ''' <summary>
-    ''' The derivatives market through its toolbar: add a derivative for the ticked firm and save, find it with
-    ''' Browse, delete it from all firms, exit.
+    ''' A Branch login: the reject reason master opens and loads its list through the service's host, and Browse
+    ''' finds there the reason saved on the HO login. (Its procedure calls stop at the service: see the README.)
     ''' </summary>
     <Fact>
-    Public Sub DerivativeIsAddedFoundAndDeletedThroughItsToolbar()
+    Public Sub BranchLoginListsAndFindsThroughTheService()
+        Dim opened = Me.Opened("mnureason", "frmRejReasonMaster")
+        Try
+            Click(opened.Screen, "Add")
+            Type(opened.Screen, "ntxtReasonCode", "51")
+            Type(opened.Screen, "ctxtReasonDescription", "Stamp missing")
+            Click(opened.Screen, "Save")
+        Finally
+            Leave(opened)
+        End Try
+        Using host = BranchLoginTests.StartedHost()
+            opened = Nothing
+            Try
+                opened = Me.Opened("mnureason", "frmRejReasonMaster", branch:=True)
+                ' The browse window lists the reasons read through the service; the action audit that follows is a
+                ' procedure call, which stops at the service (its message is not checked here).
+                Assert.Equal("Browse :Reject Reason Master Details", Click(opened.Screen, "Browse", pick:="51").First())
+                Assert.Equal("Stamp missing", CStr(Member(opened.Screen, "ctxtReasonDescription").Text))
+            Finally
+                Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The derivatives market through its toolbar: add a derivative for the ticked firm and save, find it with
+    ''' Browse, change its multiplier, export the company list, delete it from all firms, exit.
+    ''' </summary>
+    <Fact>
+    Public Sub DerivativeIsAddedFoundModifiedAndDeletedThroughItsToolbar()
         Dim opened = Me.Opened("mnubravaNixsMaster", "FrmBravaNixsMaster")
         Dim screen = opened.Screen
         Try
@@ -226,6 +280,15 @@ Public Class OtherMastersTests
             Click(screen, "Browse", pick:="1")
             Assert.Equal("NIFTYFUT", CStr(Member(screen, "cTxtSearchCode").Text))
             Assert.Equal("50", CStr(Member(screen, "cTxtContractMul").Text))
+
+            Click(screen, "Edit")
+            Type(screen, "cTxtContractMul", "75")
+            Assert.Equal({"Do you want to save this Record ?", "Record Saved Successfully"}, Click(screen, "Save"))
+            Assert.Equal("75", CStr(Rows("select multiplier from company where oowncode = 'NIFTYFUT'").Rows(0)(0)))
+            ' The export is the firms' company list loaded at start-up.
+            Dim exported = Click(screen, "Excel")
+            Assert.Contains("Own Code", exported)
+            Assert.Contains("RELIANCE", exported)
 
             Assert.Equal({"Do You want to Delete this Record from all Firms ?", "Record Deleted Successfully"}, Click(screen, "Delete"))
             Assert.Equal(0, Rows("select 1 from company where oowncode = 'NIFTYFUT'").Rows.Count)
@@ -258,6 +321,42 @@ Public Class OtherMastersTests
         Assert.True(shown.Count = 0, String.Join(" | ", shown))
     End Sub
 
+    ''' <summary>
+    ''' Master Label: pick a firm, Refresh lists its labels, rename one and Save: the file goes to the FTP host and
+    ''' SP_CMMASTERLABEL stores the labels; Exit closes it.
+    ''' </summary>
+    <Fact>
+    Public Sub MasterLabelSavesAFirmsLabelsThroughTheFtpHost()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = Me.Opened("mnulabel", "frmMasterLabel")
+            Dim screen = opened.Screen
+            Try
+                Dim firm = CType(Member(screen, "leldfirmname"), DevExpress.XtraEditors.LookUpEdit)
+                firm.Focus()
+                firm.EditValue = "1"
+                Doing(Sub() CType(Member(screen, "ccboMasterSelection"), Control).Focus())
+                Assert.False(firm.Enabled)
+                Dim refresh = CType(Member(screen, "hleRefresh"), DevExpress.XtraEditors.HyperLinkEdit)
+                Assert.Empty(Doing(Sub() refresh.ShowBrowser()))
+                Dim view = CType(Member(screen, "grVwMasterLabel"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Assert.Equal(2, view.RowCount)
+                Dim row = Enumerable.Range(0, 2).Single(Function(r) CStr(view.GetRowCellValue(r, "COLDIDENTIFIER")) = "CFIELD1")
+                view.SetRowCellValue(row, "CLABELIDENTIFIER", "Profession")
+
+                Dim save = CType(Member(screen, "hleSave"), DevExpress.XtraEditors.HyperLinkEdit)
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Doing(Sub() save.ShowBrowser()))
+                Assert.Contains("MasterLabel.csv", ftp.Received)
+                Dim stored = Rows("select clabelidentifier from ldbo.tblmasterlabelidentifier where cfirmnumber = '1' order by nlabelnumber")
+                Assert.Equal({"Profession", "Dependants"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+
+                Assert.Equal({"Do You Want To Exit"}, Doing(Sub() CType(Member(screen, "hleExit"), DevExpress.XtraEditors.HyperLinkEdit).ShowBrowser()))
+                Assert.True(screen.IsDisposed)
+            Finally
+                Leave(opened)
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>Profile Setting: edit the slab display and the number of checkers, test the connections, save.</summary>
     <Fact>
     Public Sub ProfileSettingSavesAfterItsConnectionTest()
@@ -276,9 +375,9 @@ Public Class OtherMastersTests
         End Try
     End Sub
 
-    ''' <summary>CM Document Master: add a document of a proof and save, find it with Browse, delete it.</summary>
+    ''' <summary>CM Document Master: add a document of a proof and save, find it with Browse, modify it, export the list, delete it.</summary>
     <Fact>
-    Public Sub DocumentIsAddedFoundAndDeletedThroughItsToolbar()
+    Public Sub DocumentIsAddedFoundModifiedAndDeletedThroughItsToolbar()
         Dim opened = Me.Opened("mnudocmaster", "frmCmMaster")
         Dim screen = opened.Screen
         Try
@@ -293,10 +392,52 @@ Public Class OtherMastersTests
             Dim found = Click(screen, "Browse", pick:=CStr(stored.Rows(0)(0)))
             Assert.Equal({"Browse :Document Master Details"}, found)
             Assert.Equal("PAN", CStr(Member(screen, "ctxtDocumentCode").Text))
+
+            Click(screen, "Edit")
+            Type(screen, "ctxtDocumentDescription", "PAN card copy")
+            Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, Click(screen, "Save"))
+            Assert.Equal("PAN card copy", CStr(Rows("select cdocumentdesc from tblcmdocument where cdocumentcode = 'PAN'").Rows(0)(0)))
+            Dim exported = Click(screen, "Excel")
+            Assert.Contains("PAN card copy", exported)
+
+            Click(screen, "Browse", pick:=CStr(stored.Rows(0)(0)))
             Click(screen, "Delete")
             Assert.Equal(0, Rows("select 1 from tblcmdocument where cdocumentcode = 'PAN'").Rows.Count)
         Finally
             Leave(opened)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' CM Document Master: a document with its format file, picked through the open-file window; Save sends the file
+    ''' to the FTP host and the document keeps its bytes.
+    ''' </summary>
+    <Fact>
+    Public Sub DocumentUploadsItsFormatThroughTheFtpHost()
+        Dim picture = IO.Path.Combine(IO.Path.GetTempPath(), "panformat.jpg")
+        Using image As New Drawing.Bitmap(8, 8)
+            image.Save(picture, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = Me.Opened("mnudocmaster", "frmCmMaster")
+            Dim screen = opened.Screen
+            Try
+                Click(screen, "Add")
+                CType(Member(screen, "leDocumenttype"), DevExpress.XtraEditors.BaseEdit).EditValue = "POI"
+                Type(screen, "ctxtDocumentCode", "PANF")
+                Type(screen, "ctxtDocumentDescription", "PAN card format")
+                CType(Member(screen, "chkUploadFormat"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                Dim load = CType(Member(screen, "btnLoadDoc"), Control)
+                Doing(Sub() GetType(Control).GetMethod("OnClick", Any).Invoke(load, {EventArgs.Empty}), file:=picture)
+                Assert.Equal(picture, load.Text)
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Click(screen, "Save"))
+                Assert.Contains("panformat.jpg", ftp.Received)
+                Dim stored = Rows("select cuploadformat, cfilename, pdocformat from tblcmdocument where cdocumentcode = 'PANF'")
+                Assert.Equal({"Y", "panformat.jpg"}, {CStr(stored.Rows(0)(0)), CStr(stored.Rows(0)(1))})
+                Assert.Equal(IO.File.ReadAllBytes(picture), CType(stored.Rows(0)(2), Byte()))
+            Finally
+                Leave(opened)
+            End Try
+        End Using
     End Sub
 End Class
