@@ -210,16 +210,6 @@ Partial Public Class frmMenu
         Me.mnucompparameter.Enabled = False
     End Sub
 
-    Private Sub mnCompany_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnCompany.ItemClick
-        ' The company, parameter, mandatory and reset-display items are disabled together, so only
-        ' one of these screens can be opened from the menu. MainformDisplay is not called here.
-        Me.mnucompparameter.Enabled = False
-        Me.mnumandatory.Enabled = False
-        Me.mnuResetDisplay.Enabled = False
-        frmCompany.MdiParent = Me
-        frmCompany.Show()
-        Me.mnCompany.Enabled = False
-    End Sub
 
     Private Sub mnuBank_ItemClick(ByVal sender As System.Object,
                                   ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBank.ItemClick

@@ -231,6 +231,23 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
+    Public Sub CompanyInformationShowsTheSignedInCompanyAndGivesBackItsMenuItemsOnClosing()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            CType(Member(menu, "mnCompany"), DevExpress.XtraBars.BarItem).PerformClick()
+            Application.DoEvents()
+            Dim screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmCompany)().Single()
+            Assert.Equal("LOCAL TEST COMPANY", screen.Controls.Find("txt0", True)(0).Text)
+            Assert.Equal("0010", screen.Controls.Find("txt15", True)(0).Text)
+            Assert.False(CType(Member(menu, "mnumandatory"), DevExpress.XtraBars.BarItem).Enabled)
+            screen.Close()
+            Assert.True(CType(Member(menu, "mnumandatory"), DevExpress.XtraBars.BarItem).Enabled AndAlso CType(Member(menu, "mnCompany"), DevExpress.XtraBars.BarItem).Enabled)
+        Finally
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DomainNameIsAddedFoundAgainAndDeleted()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
