@@ -113,12 +113,12 @@ Public Class ReportsTests
     End Property
 
     ''' <summary>Clicks a report item and gives the screen it opened. frmRptAll's load reads an image name from each of its
-    ''' toolbar's items, which DevExpress's items do not have, and frmcomrpt's constructor names its output lookup's
-    ''' columns from the hidden string table, so each shows the program's error message once (README, report screens).</summary>
+    ''' toolbar's items, which DevExpress's items do not have, so it shows the program's error message once (README,
+    ''' report screens); frmcomrpt, whose output lookup's columns come from the hidden string table, opens without one.</summary>
     Private Shared Function OpenReport(Of T As Form)(menu As WindowsApplication1.frmMenu, item As String) As T
         Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
         Application.DoEvents()
-        Assert.Equal({"ZENSATRO -  Application Error"}, shown)
+        Assert.Equal(If(GetType(T) Is GetType(WindowsApplication1.frmcomrpt), New String() {}, {"ZENSATRO -  Application Error"}), shown)
         Return menu.MdiChildren.OfType(Of T)().Last()
     End Function
 
