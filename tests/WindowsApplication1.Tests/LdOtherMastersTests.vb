@@ -37,12 +37,23 @@ Public Class LdOtherMastersTests
     End Function
 
     ''' <summary>Runs the action, answering each message box it shows with the first of these buttons (by its text,
-    ''' e.g. "Yes") that the box offers, else closing it; gives each box's caption and text.</summary>
+    ''' e.g. "Yes") that the box offers, else closing it, and the browse window by double-clicking the first row
+    ''' that holds one of these values; gives each window's caption and text.</summary>
     Private Shared Function Answering(action As Action, ParamArray answers As String()) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   If TypeOf f Is WindowsApplication1.FrmCommonBrowse Then
+                                       Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Member(f, "grvwBrowse")
+                                       Dim row = Enumerable.Range(0, view.RowCount).Where(Function(r) view.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Any(Function(c) answers.Contains(CStr(view.GetRowCellValue(r, c))))).DefaultIfEmpty(-1).First()
+                                       shown.Add(f.Text)
+                                       If row < 0 Then f.Close() : Continue For
+                                       view.FocusedRowHandle = row
+                                       Dim rows = f.Controls.Find("grconBrowse", True).Single().Controls.OfType(Of DataGridView)().Single()
+                                       GetType(Control).GetMethod("OnDoubleClick", Hidden).Invoke(rows, {EventArgs.Empty})
+                                       Continue For
+                                   End If
                                    Dim all = AllControls(f).ToList()
                                    Dim text = f.GetType().GetField("msgbox_text", Hidden)
                                    shown.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
@@ -236,7 +247,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub CategoryMasterAddsEditsAndDeletesACategoryForAFirm()
+    Public Sub CategoryMasterAddsEditsBrowsesAndDeletesCategoriesForAFirm()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLdCategoryMaster", Nothing)
@@ -256,8 +267,20 @@ Public Class LdOtherMastersTests
             saved = Toolbar(bar, "Save", "Yes", "OK")
             Assert.True("Category uno" = CStr(Scalar("select max(ccategorydescription) from tblcategorymaster where ccategorycode = 'C1'")), String.Join(" | ", saved))
 
+            ' A second category; Browse finds the first again.
+            Toolbar(bar, "Add")
+            Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Member(screen, "ctxtCategoryCode").Text = "C2"
+            Member(screen, "ctxtSubCategoryCode").Text = "S2"
+            Member(screen, "ctxtSchemeCode").Text = "SC2"
+            Member(screen, "ctxtDescp").Text = "Category two"
+            Toolbar(bar, "Save", "Yes", "OK")
+            Assert.Equal("C2", Member(screen, "ctxtCategoryCode").Text)
+            Dim browsed = Toolbar(bar, "Browse", "C1")
+            Assert.True("C1" = Member(screen, "ctxtCategoryCode").Text, String.Join(" | ", browsed))
+
             Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
-            Assert.True(0L = CLng(Scalar("select count(*) from tblcategorymaster where ccategorycode = 'C1'")), String.Join(" | ", deleted))
+            Assert.True(0L = CLng(Scalar("select count(*) from tblcategorymaster where ccategorycode = 'C1'")) AndAlso 1L = CLng(Scalar("select count(*) from tblcategorymaster")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
