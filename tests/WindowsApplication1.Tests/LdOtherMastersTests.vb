@@ -287,7 +287,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub ChequeBookMasterAddsEditsAndDeletesABanksBook()
+    Public Sub ChequeBookMasterAddsEditsBrowsesAndDeletesABanksBooks()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLdChequeBookMaster", Nothing)
@@ -306,8 +306,20 @@ Public Class LdOtherMastersTests
             saved = Toolbar(bar, "Save", "Yes", "OK")
             Assert.True(100060 = CDec(Scalar("select max(nendchequeno) from tblchqbook where cbankcode = 'HDFC01'")), String.Join(" | ", saved))
 
+            ' The bank's second book; Browse finds the first again.
+            Toolbar(bar, "Add")
+            Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Member(screen, "ctxtBankCode").Text = "HDFC01"
+            Member(screen, "ntxtBookNo").Text = "2"
+            Member(screen, "ntxtStartCheque").Text = "200001"
+            Member(screen, "ntxtEndCheque").Text = "200050"
+            saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True(2L = CLng(Scalar("select count(*) from tblchqbook")), String.Join(" | ", saved))
+            Dim browsed = Toolbar(bar, "Browse", "100001")
+            Assert.True("1" = Member(screen, "ntxtBookNo").Text, String.Join(" | ", browsed))
+
             Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
-            Assert.True(0L = CLng(Scalar("select count(*) from tblchqbook where cbankcode = 'HDFC01'")), String.Join(" | ", deleted))
+            Assert.True(0L = CLng(Scalar("select count(*) from tblchqbook where nbooknumber = 1")) AndAlso 1L = CLng(Scalar("select count(*) from tblchqbook")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
