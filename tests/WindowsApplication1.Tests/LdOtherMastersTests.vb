@@ -162,7 +162,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub RiskProfileMasterAddsEditsAndDeletesAProfile()
+    Public Sub RiskProfileMasterAddsEditsBrowsesAndDeletesProfiles()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLDRiskProfileMaster", Nothing)
@@ -181,8 +181,19 @@ Public Class LdOtherMastersTests
             Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.Equal(20D, CDec(Scalar("select nbhaircutlevel1 from tblriskprofile where nriskprofilecode = 7")))
 
+            ' A second profile; Browse finds the first again.
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "ccboFirmnumber").EditValue = "1"
+            Member(screen, "ctxtRiskCode").Text = "8"
+            Member(screen, "ctxtBFLevelI").Text = "30"
+            Member(screen, "ctxtAFLevelI").Text = "35"
+            saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True("8" = Member(screen, "ctxtRiskCode").Text, String.Join(" | ", saved))
+            Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "7")
+            Assert.True("7" = Member(screen, "ctxtRiskCode").Text, String.Join(" | ", browsed))
+
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
-            Assert.Equal(0L, CLng(Scalar("select count(*) from tblriskprofile")))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from tblriskprofile where nriskprofilecode = 7")))
         Finally
             CloseAll(menu)
         End Try
