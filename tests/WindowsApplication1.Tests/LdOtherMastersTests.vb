@@ -200,7 +200,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub CustodianMasterAddsEditsAndDeletesAParticipant()
+    Public Sub CustodianMasterAddsEditsBrowsesAndDeletesParticipants()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLDcustodianmast", Nothing)
@@ -221,8 +221,21 @@ Public Class LdOtherMastersTests
             saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True("XYZ CUSTODIAL" = CStr(Scalar("select max(ccustodianname) from tblcustodian where ccustodian = 'P100'")), String.Join(" | ", saved))
 
+            ' A second participant; Browse finds the first again.
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "ccboFirmnumber").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "NSE"
+            Member(screen, "ctxtparticipantcode").Text = "P200"
+            Member(screen, "ctxtterminalcode").Text = "T001"
+            Member(screen, "ctxtcustodiancode").Text = "C8"
+            Member(screen, "ctxtcustinstitution").Text = "DEF CUSTODIAL"
+            saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True("P200" = Member(screen, "ctxtparticipantcode").Text, String.Join(" | ", saved))
+            Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "P100")
+            Assert.True("P100" = Member(screen, "ctxtparticipantcode").Text, String.Join(" | ", browsed))
+
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
-            Assert.Equal(0L, CLng(Scalar("select count(*) from tblcustodian")))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from tblcustodian where ccustodian = 'P100'")))
         Finally
             CloseAll(menu)
         End Try
