@@ -242,7 +242,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub PrefixMasterAddsEditsAndDeletesASettlementsPrefixes()
+    Public Sub PrefixMasterAddsEditsBrowsesAndDeletesASettlementsPrefixes()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuldPrefixNumbermast", Nothing)
@@ -263,8 +263,22 @@ Public Class LdOtherMastersTests
             saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True("BX" = CStr(Scalar("select max(billprefix) from ldbo.billprefix where vallan = '2026001'")), String.Join(" | ", saved))
 
+            ' The settlement's prefixes on a second exchange; Browse finds the first again.
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "ccboFirmnumber").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "BSE"
+            Member(screen, "leBookType").EditValue = "N"
+            Member(screen, "ctxtSettlement").Text = "2026001"
+            Member(screen, "ctxtBillPrefix").Text = "BB"
+            Member(screen, "ctxtDeliveryNote").Text = "DB"
+            Member(screen, "ctxtContractPrefix").Text = "CB"
+            saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True(2L = CLng(Scalar("select count(*) from ldbo.billprefix")) AndAlso "BB" = Member(screen, "ctxtBillPrefix").Text, String.Join(" | ", saved))
+            Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "BX")
+            Assert.True("BX" = Member(screen, "ctxtBillPrefix").Text, String.Join(" | ", browsed))
+
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
-            Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.billprefix")))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.billprefix where exchange = 'NSE'")))
         Finally
             CloseAll(menu)
         End Try
