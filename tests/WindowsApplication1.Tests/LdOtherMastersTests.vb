@@ -364,7 +364,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub AmlProfileMasterAddsAProfileForAFirmAndDeletesIt()
+    Public Sub AmlProfileMasterAddsBrowsesAndDeletesAFirmsProfile()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuAMLMasterProfile", Nothing)
@@ -382,6 +382,11 @@ Public Class LdOtherMastersTests
             Dim saved = Toolbar(screen, "LDBarManager", "Save", "Yes", "OK")
             Assert.True(1000 = CDec(Scalar("select coalesce(max(ndailyjobbingturnover), 0) from tblamlmaster where namlprofilecode = 5 and cfirmnumber = '1'")), String.Join(" | ", saved))
             Assert.Equal("5", Member(screen, "cTxtAMCProfileCode").Text)
+            ' Browse finds the seeded profile, then the new one again.
+            Dim browsed = Toolbar(screen, "LDBarManager", "Browse", "1")
+            Assert.True("1" = Member(screen, "cTxtAMCProfileCode").Text, String.Join(" | ", browsed))
+            browsed = Toolbar(screen, "LDBarManager", "Browse", "5")
+            Assert.True("5" = Member(screen, "cTxtAMCProfileCode").Text, String.Join(" | ", browsed))
 
             saved = Toolbar(screen, "LDBarManager", "Delete", "Yes", "OK")
             Assert.True(0L = CLng(Scalar("select count(*) from tblamlmaster where namlprofilecode = 5")), String.Join(" | ", saved))
