@@ -136,7 +136,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub CommodityMasterAddsFindsAndDeletesAnItem()
+    Public Sub CommodityMasterAddsBrowsesAndDeletesItems()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuCommoditymaster", Nothing)
@@ -149,13 +149,19 @@ Public Class LdOtherMastersTests
             Member(screen, "leExchange").EditValue = "MCX"
             Member(screen, "ctxtCommodityitem").Text = "GOLD"
             Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Details already Exist"))
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "leExchange").EditValue = "MCX"
+            Member(screen, "ctxtCommodityitem").Text = "silver"
+            Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             CloseAll(menu)
 
-            ' Opened again, the screen shows the saved item, which its Delete removes.
+            ' Opened again, the screen shows a saved item; Browse finds the other, which its Delete removes.
             screen = Open(menu, "mnuCommoditymaster", Nothing)
-            Assert.Equal("GOLD", Member(screen, "ctxtCommodityitem").Text)
+            Dim other = If(CStr(Member(screen, "ctxtCommodityitem").Text) = "GOLD", "SILVER", "GOLD")
+            Dim browsed = Toolbar(screen, "brMainMenu", "Browse", other)
+            Assert.True(other = Member(screen, "ctxtCommodityitem").Text, String.Join(" | ", browsed))
             Dim deleted = Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
-            Assert.True(0L = CLng(Scalar("select count(*) from tblcommodityitem")), String.Join(" | ", deleted))
+            Assert.True(0L = CLng(Scalar("select count(*) from tblcommodityitem where ccommodityitem = '" & other & "'")) AndAlso 1L = CLng(Scalar("select count(*) from tblcommodityitem")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
