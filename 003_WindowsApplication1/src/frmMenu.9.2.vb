@@ -373,4 +373,19 @@ Partial Public Class frmMenu
         frmwatermark.Show()
         mnuwatermark.Enabled = False
     End Sub
+    Private Sub mnuClmastaudittrailreport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles RptClientMasterAudittrail.ItemClick
+        Dim lfrm = New frmAuditLDReports
+        ' mcoption is set to an empty string before Show.
+        lfrm.mcoption = ""
+        lfrm.MdiParent = Me
+        lfrm.Show()
+    End Sub
+
+    Private Sub mnulddealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddealer.ItemClick
+        MainformDisplay()
+        frmLDDealermaster.MdiParent = Me
+        frmLDDealermaster.Show()
+        mnulddealer.Enabled = False
+    End Sub
+
 End Class

@@ -35,6 +35,9 @@ Public Class LdBrokerageTests
     <InlineData("mnuTerminalBrok", "frmDisplayTerminalBrok")>
     <InlineData("mnuOptWriterBrok", "frmDisplayOptionBrok")>
     <InlineData("mnuNormalDeviceBrok", "frmNormalDeviceBrok")>
+    <InlineData("mnuDeliveryDeviceBrok", "frmDeliveryDeviceBrok")>
+    <InlineData("mnuclscripbrok", "frmDisplayClScripBrok")>
+    <InlineData("mnuldBulkBrokUpdate", "frmLDBulkBrokUpdate")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
@@ -77,6 +80,15 @@ Public Class LdBrokerageTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>The toolbar of a screen of the L&D base: its own LDBarManager, or its menu bar's (mnuBarAutomate).</summary>
+    Private Shared Function Toolbar(screen As Form) As DevExpress.XtraBars.BarManager
+        Dim any = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+        Dim own = screen.GetType().GetProperty("LDBarManager", any)
+        If own IsNot Nothing Then Return CType(own.GetValue(screen), DevExpress.XtraBars.BarManager)
+        Dim holder = screen.GetType().GetProperty("mnuBarAutomate", any).GetValue(screen)
+        Return CType(holder.GetType().GetProperty("brMainMenu", any).GetValue(holder), DevExpress.XtraBars.BarManager)
+    End Function
+
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
         Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
@@ -117,6 +129,128 @@ Public Class LdBrokerageTests
             name.Text = "SOUTHDESK"
             AnsweringYes(Sub() Click(manager, "Delete"))
             Assert.DoesNotContain("SOUTHDESK", names())
+        Finally
+            screen.Dispose()
+            menu.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The first value the query gives, read as the program reads its tables (ModDataCall.LD_DataTable).</summary>
+    Private Shared Function Scalar(sql As String) As Object
+        Dim g = Program.GetType("WindowsApplication1.generalmodule")
+        Dim args As Object() = {sql, g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), ""}
+        Dim table = CType(Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(Nothing, args), DataTable)
+        Return If(table.Rows.Count = 0, Nothing, table.Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub NormalDeviceBrokerageIsSavedThroughItsProcedure()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        LoginTests.Answering(Sub()
+                                 menu.Show()
+                                 screen = OpenFromMenu(menu, "mnuNormalDeviceBrok")
+                             End Sub)
+        Dim manager = Toolbar(screen)
+        Try
+            ' The device list, the code check and the display after the save ask TORVEDOR's hidden queries, whose
+            ' errors are closed as the user does.
+            AnsweringYes(Sub()
+                             Click(manager, "Add")
+                             Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1"
+                             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokCode").Text = "DB1"
+                             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokName").Text = "DEVICE ONE"
+                             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "dtxtminbrok").Text = "5"
+                             Click(manager, "Save")
+                         End Sub)
+            Assert.Equal("DEVICE ONE", Scalar("SELECT cbrokname FROM zensatro.tbldefinebroker WHERE cbrokcode = 'DB1'"))
+        Finally
+            screen.Dispose()
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProductSchemeIsAddedWithItsPlatformsModifiedAndDeleted()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        LoginTests.Answering(Sub()
+                                 menu.Show()
+                                 screen = OpenFromMenu(menu, "mnuProductschememaster")
+                             End Sub)
+        Dim manager = Field(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
+        Try
+            Click(manager, "Add")
+            Assert.Equal({"Please Enter Product Code"}, AnsweringYes(Sub() Click(manager, "Save")))
+            Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductCode").Text = "GOLD1"
+            Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductName").Text = "GOLD PLAN"
+            Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtValidityPeriod").Text = "12"
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lefirmType").EditValue = "EQUITY"
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAccountType").EditValue = "ONLINE"
+            Dim platforms = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwTradePlatform")
+            For Each row In {0, 1}
+                platforms.SetRowCellValue(row, "NSELECT", "1")
+                platforms.SetRowCellValue(row, "CACCOUNTTYPE", "ONLINE")
+                platforms.SetRowCellValue(row, "NCHARGEAMOUNT", 10 * (row + 1))
+            Next
+            Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Click(manager, "Save")))
+            Assert.Equal("GOLD PLAN", Scalar("SELECT cproductname FROM zensatro.tblproductscheme WHERE cproductcode = 'GOLD1'"))
+            Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblproductplatform WHERE cproductcode = 'GOLD1' AND nselect = 1"))
+            ' The navigator shows the saved scheme again; Edit changes its name.
+            Assert.Equal("GOLD1", Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductCode").Text)
+            Click(manager, "Edit")
+            Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductName").Text = "GOLD PLAN TWO"
+            Assert.Contains("Record Updated Successfully", AnsweringYes(Sub() Click(manager, "Save")))
+            Assert.Equal("GOLD PLAN TWO", Scalar("SELECT cproductname FROM zensatro.tblproductscheme WHERE cproductcode = 'GOLD1'"))
+
+            Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Click(manager, "Delete")))
+            Assert.Null(Scalar("SELECT cproductname FROM zensatro.tblproductscheme WHERE cproductcode = 'GOLD1'"))
+        Finally
+            screen.Dispose()
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CarryForwardBrokerageIsAddedForTwoFirmsModifiedAndDeleted()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        LoginTests.Answering(Sub()
+                                 menu.Show()
+                                 screen = OpenFromMenu(menu, "mnucarryBrok")
+                             End Sub)
+        Dim manager = Toolbar(screen)
+        Dim name = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokDesc")
+        Try
+            Dim shown = AnsweringYes(Sub()
+                                         Click(manager, "Add")
+                                         Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokCode").Text = "CF1"
+                                         name.Text = "CARRY ONE"
+                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "dtxtMinBrok").Text = "5"
+                                         Dim slabs = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCarrybrokslab")
+                                         slabs.SetRowCellValue(0, "NENDRS", 99999)
+                                         slabs.SetRowCellValue(0, "NBROKRATE", 0.5)
+                                         Click(manager, "Save")
+                                     End Sub)
+            Assert.Contains("Record Saved Successfully", shown)
+            Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblcarryfwdbrokdetail WHERE cbrokcode = 'CF1' AND nendrs = 99999"))
+            Assert.Equal("CARRY ONE", name.Text)
+
+            shown = AnsweringYes(Sub()
+                                     Click(manager, "Edit")
+                                     name.Text = "CARRY TWO"
+                                     Click(manager, "Save")
+                                 End Sub)
+            Assert.Contains("Record Updated Successfully", shown)
+            Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblcarryfwdbrokmaster WHERE cbrokcode = 'CF1' AND cbrokname = 'CARRY TWO'"))
+
+            shown = AnsweringYes(Sub() Click(manager, "Delete"))
+            Assert.Contains("Record Deleted Successfully", shown)
+            Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblcarryfwdbrokmaster WHERE cbrokcode = 'CF1'"))
         Finally
             screen.Dispose()
             menu.Dispose()
