@@ -38,7 +38,7 @@ Public Class LdOtherMastersTests
 
     ''' <summary>Runs the action, answering each message box it shows with the first of these buttons (by its text,
     ''' e.g. "Yes") that the box offers, else closing it, and the browse window by double-clicking the first row
-    ''' that holds one of these values; gives each window's caption and text.</summary>
+    ''' that holds one of these values; gives each window's caption and text (the export window's: its sheet's texts).</summary>
     Private Shared Function Answering(action As Action, ParamArray answers As String()) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
@@ -52,6 +52,17 @@ Public Class LdOtherMastersTests
                                        view.FocusedRowHandle = row
                                        Dim rows = f.Controls.Find("grconBrowse", True).Single().Controls.OfType(Of DataGridView)().Single()
                                        GetType(Control).GetMethod("OnDoubleClick", Hidden).Invoke(rows, {EventArgs.Empty})
+                                       Continue For
+                                   End If
+                                   If f.GetType().Name = "FrmSpreadSheet" Then
+                                       Dim sheet As DevExpress.Spreadsheet.Worksheet = CType(Member(f, "SpreadsheetCtrl"), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
+                                       shown.Add(f.Text)
+                                       For r = 1 To 20
+                                           For Each c In "ABC"
+                                               If sheet.Cells(c & r).Value IsNot Nothing Then shown.Add(CStr(sheet.Cells(c & r).Value).Trim())
+                                           Next
+                                       Next
+                                       f.Close()
                                        Continue For
                                    End If
                                    Dim all = AllControls(f).ToList()
@@ -136,7 +147,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub CommodityMasterAddsBrowsesAndDeletesItems()
+    Public Sub CommodityMasterAddsBrowsesExportsAndDeletesItems()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuCommoditymaster", Nothing)
@@ -157,6 +168,8 @@ Public Class LdOtherMastersTests
 
             ' Opened again, the screen shows a saved item; Browse finds the other, which its Delete removes.
             screen = Open(menu, "mnuCommoditymaster", Nothing)
+            Dim exported = Toolbar(screen, "brMainMenu", "Excel", "Yes")
+            Assert.True(exported.Contains("GOLD") AndAlso exported.Contains("SILVER"), String.Join(" | ", exported))
             Dim other = If(CStr(Member(screen, "ctxtCommodityitem").Text) = "GOLD", "SILVER", "GOLD")
             Dim browsed = Toolbar(screen, "brMainMenu", "Browse", other)
             Assert.True(other = Member(screen, "ctxtCommodityitem").Text, String.Join(" | ", browsed))
