@@ -58,7 +58,7 @@ Public Class LdOtherMastersTests
                                        Dim sheet As DevExpress.Spreadsheet.Worksheet = CType(Member(f, "SpreadsheetCtrl"), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
                                        shown.Add(f.Text)
                                        For r = 1 To 20
-                                           For Each c In "ABC"
+                                           For Each c In "ABCDEF"
                                                If sheet.Cells(c & r).Value IsNot Nothing Then shown.Add(CStr(sheet.Cells(c & r).Value).Trim())
                                            Next
                                        Next
@@ -219,7 +219,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub CustodianMasterAddsEditsBrowsesAndDeletesParticipants()
+    Public Sub CustodianMasterAddsEditsBrowsesExportsAndDeletesParticipants()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLDcustodianmast", Nothing)
@@ -250,6 +250,8 @@ Public Class LdOtherMastersTests
             Member(screen, "ctxtcustinstitution").Text = "DEF CUSTODIAL"
             saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True("P200" = Member(screen, "ctxtparticipantcode").Text, String.Join(" | ", saved))
+            Dim exported = Toolbar(screen, "brMainMenu", "Excel")
+            Assert.True(exported.Contains("P100") AndAlso exported.Contains("P200"), String.Join(" | ", exported))
             Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "P100")
             Assert.True("P100" = Member(screen, "ctxtparticipantcode").Text, String.Join(" | ", browsed))
 
