@@ -97,3 +97,34 @@ INSERT INTO zensatro.tblauditfields (cprogramselected, ccolumncaption, ctablenam
     cdatatype, cselect) VALUES ('LD', 'Client Name', 'TBLAUDITCLMAST', 'COLDCLIENTNAME', 'CNEWCLIENTNAME', 'C', 'Y');
 INSERT INTO zensatro.tblauditclmast (ncommonclientnumber, coldclientname, cnewclientname, dmoddate, cusername,
     cmachineip) VALUES (2, 'VIKRAM DESSAI', 'VIKRAM DESAI', now(), 'CCMADMIN', '127.0.0.1');
+
+-- The L&D client brokerage audit (frmAuditLDReports as mnuldclbrokreport opens it): a client's brokerage master
+-- waiting for transmission and the carry forward, delivery, extra charges, jobbing and turnover brokerage set for it;
+-- the back office's copies (ldbo.clbadla, cldeliv, clientextracharge, cljobb and clientturn) are compared with them,
+-- and a setting without one (transaction number 0) is listed as new.
+CREATE TABLE IF NOT EXISTS zensatro.tblldbrokclmast (cldowncode varchar(4000), cfirmnumber varchar(4000),
+    cldintcode varchar(4000), cstatus varchar(1), cmaker varchar(4000), cmakermachineip varchar(4000),
+    cchecker varchar(4000), dverifydate timestamp, ccheckermachineip varchar(4000), dtransmitdate timestamp);
+CREATE TABLE IF NOT EXISTS zensatro.tblstcildclcarrybrok (cldowncode varchar(4000), cfirmnumber varchar(4000),
+    cexchcode varchar(4000), cbooktype varchar(4000), cgroupcode varchar(4000), nprouctcode numeric,
+    ccarrybrokcode varchar(4000), dvalidupto date, dmodifieddate timestamp, cmaker varchar(4000),
+    nbroktransactionno numeric);
+CREATE TABLE IF NOT EXISTS ldbo.clbadla (code varchar(4000), firmnumber varchar(4000), exchange varchar(4000),
+    bookcode varchar(4000), nproductcode numeric, brokcode varchar(4000), dvalidupto date, broktransactionno numeric);
+INSERT INTO zensatro.tblldbrokclmast (cldowncode, cfirmnumber, cldintcode, cstatus, cmaker, cmakermachineip)
+VALUES ('C0001', '1', 'C0001', 'V', 'CCMADMIN', '127.0.0.1');
+INSERT INTO zensatro.tblstcildclcarrybrok (cldowncode, cfirmnumber, cexchcode, cbooktype, cgroupcode, nprouctcode,
+    ccarrybrokcode, dvalidupto, dmodifieddate, cmaker, nbroktransactionno)
+VALUES ('C0001', '1', 'NSE', 'N', 'G1', 1, 'CB01', date '2030-03-31', now(), 'CCMADMIN', 0);
+CREATE TABLE IF NOT EXISTS zensatro.tblstcildcldeliverybrok (LIKE zensatro.tblstcildclcarrybrok);
+ALTER TABLE zensatro.tblstcildcldeliverybrok ADD COLUMN IF NOT EXISTS cdeliverybrokcode varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblstcildclextracharges (LIKE zensatro.tblstcildclcarrybrok);
+ALTER TABLE zensatro.tblstcildclextracharges ADD COLUMN IF NOT EXISTS cextrachargescode varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblstcildcljobbingbrok (LIKE zensatro.tblstcildclcarrybrok);
+ALTER TABLE zensatro.tblstcildcljobbingbrok ADD COLUMN IF NOT EXISTS cjobbingbrokcode varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblstcildclturnover (LIKE zensatro.tblstcildclcarrybrok);
+ALTER TABLE zensatro.tblstcildclturnover ADD COLUMN IF NOT EXISTS cturnoverbrokcode varchar(4000);
+CREATE TABLE IF NOT EXISTS ldbo.cldeliv (LIKE ldbo.clbadla);
+CREATE TABLE IF NOT EXISTS ldbo.clientextracharge (LIKE ldbo.clbadla);
+CREATE TABLE IF NOT EXISTS ldbo.cljobb (LIKE ldbo.clbadla);
+CREATE TABLE IF NOT EXISTS zensatro.clientturn (LIKE ldbo.clbadla);

@@ -210,4 +210,21 @@ Public Class ReportsTests
             Assert.Contains(exported, Function(l) l.Contains("VIKRAM DESSAI") AndAlso l.Contains("CCMADMIN"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub LdClientBrokerageAuditListsTheNewSettingsPrintsAndExportsThem()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmAuditLDReports)(menu, "mnuldclbrokreport")
+            ' The first report (carry forward brokerage) of today: the client's setting that the back office lacks.
+            Assert.Equal("CARRY BROKERAGE EDIT", CType(Member(screen, "ccboReportType"), DevExpress.XtraEditors.ComboBoxEdit).Text)
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
+            Dim grid = CType(Member(screen, "grvwAuditBankDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal(1, grid.RowCount)
+            Assert.Equal("C0001", grid.GetRowCellValue(0, "Client Code"))
+            Assert.Equal("CB01", grid.GetRowCellValue(0, "New Brok. Code"))
+            ' Print previews the rows through RptCyteVoAudit; Excel (not customized) shows them in the spreadsheet window.
+            Assert.Contains(ShownRows(Sub() Run(screen, "cmdPrint_Click", screen, EventArgs.Empty)), Function(l) l.Contains("C0001") AndAlso l.Contains("CB01"))
+            Assert.Contains(ShownRows(Sub() Run(screen, "cmdExcel_Click", screen, EventArgs.Empty)), Function(l) l.Contains("C0001") AndAlso l.Contains("EQUITY"))
+        End Using
+    End Sub
 End Class
