@@ -159,7 +159,8 @@ CREATE TABLE IF NOT EXISTS zensatro.tblccmkracountry (ccountrycode varchar(10), 
 INSERT INTO zensatro.tblccmkracountry (ccountrycode, ccountrydesc) VALUES ('IN', 'India');
 
 -- CIP score branch master (frmcipscorebranchmaster): for an age criterion and a branch, which CIP scores
--- move the client to the destination branch.
+-- move the client to the destination branch. This screen reads an answer starting "99" as its error and any other
+-- as done, so the procedure answers its errors with 99 and its work with 97 (which the client commits too).
 CREATE TABLE zensatro.tblcipscorebranch (
   cagecriteria varchar(20), cbranchcode varchar(20), cscoreblank varchar(1), cscore0 varchar(1), cscore1 varchar(1),
   cscore2 varchar(1), cscore3 varchar(1), cscore4 varchar(1), cscore5 varchar(1), cscore6 varchar(1),
@@ -173,21 +174,21 @@ LANGUAGE plpgsql AS $$
 BEGIN
   IF upper(icuact) = 'I' THEN
     IF EXISTS (SELECT 1 FROM zensatro.tblcipscorebranch WHERE cagecriteria = icagecriteria AND cbranchcode = icbranchcode) THEN
-      oresult := '98Branch ' || icbranchcode || ' already has scores for ' || icagecriteria; RETURN;
+      oresult := '99Branch ' || icbranchcode || ' already has scores for ' || icagecriteria; RETURN;
     END IF;
     INSERT INTO zensatro.tblcipscorebranch VALUES (icagecriteria, icbranchcode, icscoreblank, icscore0, icscore1, icscore2,
       icscore3, icscore4, icscore5, icscore6, icdestbranchcode);
-    oresult := '99Record Saved Successfully';
+    oresult := '97Record Saved Successfully';
   ELSIF upper(icuact) = 'U' THEN
     UPDATE zensatro.tblcipscorebranch SET cscoreblank = icscoreblank, cscore0 = icscore0, cscore1 = icscore1, cscore2 = icscore2,
       cscore3 = icscore3, cscore4 = icscore4, cscore5 = icscore5, cscore6 = icscore6, cdestbranchcode = icdestbranchcode
      WHERE cagecriteria = icagecriteria AND cbranchcode = icbranchcode;
-    oresult := '99Record Updated Successfully';
+    oresult := '97Record Updated Successfully';
   ELSIF upper(icuact) = 'D' THEN
     DELETE FROM zensatro.tblcipscorebranch WHERE cagecriteria = icagecriteria AND cbranchcode = icbranchcode;
-    oresult := '99Record Deleted Successfully';
+    oresult := '97Record Deleted Successfully';
   ELSE
-    oresult := '98Error: unknown mode ' || coalesce(icuact, '');
+    oresult := '99Error: unknown mode ' || coalesce(icuact, '');
   END IF;
 END $$;
 
@@ -441,4 +442,51 @@ BEGIN
     END LOOP;
   END IF;
   oresult := '99Branch Activation Saved Successfully';
+END $$;
+
+-- Common branch master (frmCommonBranchmaster): the depositories' companies (DP ids) and branches its look-ups and
+-- checks read over their links; the CDSL company row is the one db/120 (other masters) gives Profile Setting.
+CREATE TABLE dpcdsl.tblbranchmaster (nfirmnumber numeric, cbranchcode varchar(20), cbranchname varchar(100));
+INSERT INTO dpcdsl.tblbranchmaster VALUES (1, 'CDSLHO', 'CDSL HEAD OFFICE');
+CREATE TABLE dpnsdl.tblcompanymaster (cdpid varchar(10), nfirmnumber numeric);
+INSERT INTO dpnsdl.tblcompanymaster VALUES ('IN300001', 1);
+CREATE TABLE dpnsdl.tblbranchmaster (nfirmnumber numeric, cbranchcode varchar(20), cbranchname varchar(100));
+INSERT INTO dpnsdl.tblbranchmaster VALUES (1, 'NSDLHO', 'NSDL HEAD OFFICE');
+
+-- Adds (I), changes (U) or deletes (D) a common branch: its LD firm and branch and its CDSL and NSDL DP ids and
+-- branches. A back office whose connection flag is Y must hold the branch code given for it.
+CREATE PROCEDURE zensatro.sp_commonbrmast(OUT oresult varchar, IN infirmnumber numeric, IN icuact varchar, IN iccommonbrcode varchar,
+  IN icldbrcode varchar, IN iccdslbrcode varchar, IN icnsdlbrcode varchar, IN icldfirmcode varchar, IN incdsldpid numeric,
+  IN innsdlfirmnumber numeric, IN icnsdldpid varchar, IN icldconnection varchar, IN iccdslconnection varchar, IN icnsdlconnection varchar)
+LANGUAGE plpgsql AS $$
+DECLARE lccode varchar := trim(iccommonbrcode);
+BEGIN
+  IF coalesce(lccode, '') = '' THEN oresult := '98Code Cannot be Left Blank'; RETURN; END IF;
+  IF upper(icuact) = 'D' THEN
+    DELETE FROM zensatro.tblcommonbrmast WHERE ccommonbranchcode = lccode;
+    oresult := '99Record Deleted Successfully'; RETURN;
+  ELSIF upper(icuact) NOT IN ('I', 'U') THEN
+    oresult := '98Error: unknown mode ' || coalesce(icuact, ''); RETURN;
+  END IF;
+  IF upper(icuact) = 'I' AND EXISTS (SELECT 1 FROM zensatro.tblcommonbrmast WHERE ccommonbranchcode = lccode) THEN
+    oresult := '98Common Branch Code ' || lccode || ' already exists'; RETURN;
+  END IF;
+  IF icldconnection = 'Y' AND trim(icldbrcode) <> ''
+     AND NOT EXISTS (SELECT 1 FROM ldbo.branchho WHERE firmnumber = icldfirmcode AND branchcode = trim(icldbrcode)) THEN
+    oresult := '98LD Branch ' || trim(icldbrcode) || ' does not exist'; RETURN;
+  END IF;
+  IF iccdslconnection = 'Y' AND trim(iccdslbrcode) <> ''
+     AND NOT EXISTS (SELECT 1 FROM dpcdsl.tblbranchmaster WHERE cbranchcode = trim(iccdslbrcode)) THEN
+    oresult := '98CDSL Branch ' || trim(iccdslbrcode) || ' does not exist'; RETURN;
+  END IF;
+  IF icnsdlconnection = 'Y' AND trim(icnsdlbrcode) <> ''
+     AND NOT EXISTS (SELECT 1 FROM dpnsdl.tblbranchmaster WHERE cbranchcode = trim(icnsdlbrcode)) THEN
+    oresult := '98NSDL Branch ' || trim(icnsdlbrcode) || ' does not exist'; RETURN;
+  END IF;
+  DELETE FROM zensatro.tblcommonbrmast WHERE ccommonbranchcode = lccode;
+  INSERT INTO zensatro.tblcommonbrmast (ccommonbranchcode, cfirmname, cldfirmcode, cldbranchcode, ncdsldpid, ccdslbranchcode,
+                                        cnsdldpid, cnsdlbranchcode)
+  VALUES (lccode, (SELECT cfirmname FROM ldbo.tblfirmcreation WHERE cuserfirmcode = icldfirmcode LIMIT 1), icldfirmcode,
+          trim(icldbrcode), incdsldpid, trim(iccdslbrcode), trim(icnsdldpid), trim(icnsdlbrcode));
+  oresult := CASE upper(icuact) WHEN 'I' THEN '99Record Saved Successfully' ELSE '99Record Updated Successfully' END;
 END $$;

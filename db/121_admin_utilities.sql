@@ -24,7 +24,8 @@ INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, 
 (4, 'SETRESETMANDATORY', 'Set/Reset Mandatory Fields', 454, 'ADD'),
 (5, 'DISPLAYSETTING', 'Display Settings', 101, 'ADD'),
 (6, 'SETRESETMENU', 'Set Menu Level', 443, 'ADD'),
-(7, 'USERWISEROLESAVE', 'User Wise Role Save', 441, 'ADD');
+(7, 'USERWISEROLESAVE', 'User Wise Role Save', 441, 'ADD'),
+(8, 'FTPTRANSFER', 'FTP Transfer (Check Updates download)', 471, 'ADD');
 
 DO $$
 DECLARE r record;
@@ -184,3 +185,173 @@ CREATE TABLE zensatro.tblccmupdate (
 INSERT INTO zensatro.tblccmupdate (ccompcd, nversionno, coption, cdescription, ctype, ddate) VALUES
 ('0000', 1001, 'Create User', 'Users are made with their roles and menu rights', 'New Change', DATE '2026-12-01'),
 ('0000', 1002, 'Edit Watermark', 'The report watermark is kept in the database', 'New Change', DATE '2026-12-14');
+
+-- frmPledgePreference: each pledgee BO account's preference for the company's DPs (CDSL menu 2: its ndpid,
+-- NSDL menu 3: its cdpid), which the company row gives; add (I), change (U) or delete (D) an account for the
+-- firms listed (comma-separated firm numbers as its firm list gives them, or the DP IDs a shown record gives).
+UPDATE zensatro.tblcompany SET ndpid = 12345678, cdpid = 'IN300000' WHERE nfirmnumber = 1 AND ndpid IS NULL AND cdpid IS NULL;
+CREATE TABLE zensatro.tblpledgeepreference (
+    nfirmnumber numeric,
+    cpledgeeboid varchar(16),
+    cpledgeeboname varchar(200),
+    npreference numeric
+);
+CREATE PROCEDURE zensatro.sp_pledgeepreference(OUT oresult varchar, icuact varchar, inmenuindex numeric,
+    icfirmnumber varchar, icboid varchar, icboname varchar, inpreference numeric)
+LANGUAGE plpgsql AS $$
+DECLARE lcdp text; lnfirm numeric;
+BEGIN
+  IF trim(coalesce(icboid, '')) = '' THEN oresult := '98ERR: BO ID cannot be blank'; RETURN; END IF;
+  IF upper(icuact) IN ('U', 'D') THEN
+    DELETE FROM zensatro.tblpledgeepreference WHERE cpledgeeboid = trim(icboid);
+    IF upper(icuact) = 'D' THEN oresult := '99Record Deleted Successfully'; RETURN; END IF;
+  END IF;
+  FOREACH lcdp IN ARRAY string_to_array(icfirmnumber, ',') LOOP
+    CONTINUE WHEN trim(lcdp) = '';
+    SELECT nfirmnumber INTO lnfirm FROM zensatro.tblcompany
+    WHERE nfirmnumber::text = trim(lcdp) OR trim(CASE WHEN inmenuindex = 2 THEN ndpid::text ELSE cdpid END) = trim(lcdp);
+    IF lnfirm IS NULL THEN oresult := '98ERR: Firm ' || trim(lcdp) || ' does not exist'; RETURN; END IF;
+    IF EXISTS (SELECT 1 FROM zensatro.tblpledgeepreference WHERE nfirmnumber = lnfirm AND cpledgeeboid = trim(icboid)) THEN
+      oresult := '98ERR: BO ID ' || trim(icboid) || ' already exists'; RETURN;
+    END IF;
+    INSERT INTO zensatro.tblpledgeepreference (nfirmnumber, cpledgeeboid, cpledgeeboname, npreference)
+    VALUES (lnfirm, trim(icboid), trim(icboname), inpreference);
+  END LOOP;
+  oresult := '99Record Saved Successfully';
+END $$;
+
+-- frmSMSSetting: the SMS providers (their link and the captions of its user, password, phone and text fields);
+-- SP_SMSSETTING adds (I), changes (U) or deletes (D) the provider of the id the screen gives.
+CREATE TABLE zensatro.tblsmsprovider (
+    nsmsprovider numeric PRIMARY KEY,
+    csmsproviderlink varchar(500),
+    csmsuseridcaption varchar(100),
+    csmsuserid varchar(100),
+    csmsuserpwdcaption varchar(100),
+    csmsuserpwd varchar(100),
+    cphonenocaption varchar(100),
+    ctextcaption varchar(100),
+    cflashsmscaption varchar(100),
+    cflashsms varchar(100),
+    cmessagesender varchar(100)
+);
+CREATE PROCEDURE zensatro.sp_smssetting(OUT oresult varchar, icuact varchar, insmsprovider numeric,
+    icsmsproviderlink varchar, icsmsuseridcaption varchar, icsmsuserid varchar, icsmsuserpwdcaption varchar,
+    icsmsuserpwd varchar, icphonenocaption varchar, ictextcaption varchar, icflashsmscaption varchar,
+    icflashsms varchar, icmessagesender varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF upper(icuact) = 'D' THEN
+    DELETE FROM zensatro.tblsmsprovider WHERE nsmsprovider = insmsprovider;
+    oresult := '99Record Deleted Successfully'; RETURN;
+  END IF;
+  IF trim(coalesce(icsmsproviderlink, '')) = '' THEN oresult := '98Provider Link cannot be blank'; RETURN; END IF;
+  IF upper(icuact) = 'U' THEN
+    DELETE FROM zensatro.tblsmsprovider WHERE nsmsprovider = insmsprovider;
+  ELSIF EXISTS (SELECT 1 FROM zensatro.tblsmsprovider WHERE nsmsprovider = insmsprovider) THEN
+    oresult := '98Provider ' || insmsprovider || ' already exists'; RETURN;
+  END IF;
+  INSERT INTO zensatro.tblsmsprovider VALUES (insmsprovider, icsmsproviderlink, icsmsuseridcaption, icsmsuserid,
+    icsmsuserpwdcaption, icsmsuserpwd, icphonenocaption, ictextcaption, icflashsmscaption, icflashsms, icmessagesender);
+  oresult := '99Record Saved Successfully';
+END $$;
+
+-- frmAutosmsmailsetting, frmSendSMS: the SMS and e-mail types with their message, header, footer and mail texts,
+-- each sent or not (csendsms Y/N); cclientstatus picks a type's template for a client ('0': the default one).
+CREATE TABLE zensatro.tblsmstype (
+    nsmstype numeric,
+    csendsms varchar(1) DEFAULT 'N',
+    csmsdesc varchar(100),
+    clegendvariable varchar(500),
+    cmessageheader varchar(200),
+    csmsmessage varchar(1000),
+    cmessagefooter varchar(200),
+    cemailsubject varchar(200),
+    cemailbody varchar(4000),
+    crejectemailbody varchar(4000),
+    cclientstatus varchar(1)
+);
+INSERT INTO zensatro.tblsmstype (nsmstype, csendsms, csmsdesc, clegendvariable, csmsmessage, cclientstatus) VALUES
+(1, 'N', 'Account Opening', '<CLIENTNAME> <CLIENTCODE>', '', '0'),
+(2, 'N', 'Bank Detail Change', '<CLIENTNAME> <BANKNAME>', '', '0');
+
+-- frmFormInventory: the blank application forms taken in, one row a form, in batches (nserialno). SP_FORMINWARD
+-- reads the batch's form file (Destroy 0/1, form number, branch, status, used on, remarks) from the import folder:
+-- add (I) refuses a form number already taken in, change (U) sets each form's branch, status and remarks (a form
+-- ticked Destroy becomes DESTROYED), delete (D) removes the batch.
+CREATE TABLE zensatro.tblinventory (
+    nserialno numeric,
+    dentrydate date,
+    naccounttype numeric,
+    cdoctype varchar(100),
+    cformseries varchar(10),
+    cformnumber varchar(30),
+    cbranchcode varchar(20),
+    cformstatus varchar(20),
+    dformusedon date,
+    cremarks varchar(500),
+    cmaker varchar(30)
+);
+CREATE PROCEDURE zensatro.sp_forminward(OUT oresult varchar, icuact varchar, inserialno numeric, identrydate varchar,
+    icinvinwseries varchar, inaccounttype numeric, icdoctype varchar, icmaker varchar, icfilename varchar,
+    icfiledirectory varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[];
+BEGIN
+  IF upper(icuact) = 'D' THEN
+    DELETE FROM zensatro.tblinventory WHERE nserialno = inserialno;
+    oresult := '99Record Deleted Successfully'; RETURN;
+  END IF;
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledirectory, icfilename) LOOP
+    IF upper(icuact) = 'U' THEN
+      UPDATE zensatro.tblinventory SET cbranchcode = nullif(trim(r[3]), ''),
+        cformstatus = CASE WHEN trim(r[1]) = '1' THEN 'DESTROYED' ELSE nullif(trim(r[4]), '') END, cremarks = nullif(trim(r[6]), '')
+      WHERE nserialno = inserialno AND cformnumber = trim(r[2]);
+    ELSIF EXISTS (SELECT 1 FROM zensatro.tblinventory WHERE cformseries = icinvinwseries AND cformnumber = trim(r[2])) THEN
+      oresult := '98Form ' || trim(r[2]) || ' already exists'; RETURN;
+    ELSE
+      INSERT INTO zensatro.tblinventory VALUES (inserialno,
+        CASE WHEN identrydate LIKE '%/%' THEN to_date(identrydate, 'DD/MM/YYYY') ELSE to_date(identrydate, 'DD-Mon-YYYY') END,
+        inaccounttype, icdoctype, icinvinwseries, trim(r[2]), nullif(trim(r[3]), ''), nullif(trim(r[4]), ''),
+        to_date(nullif(trim(r[5]), ''), 'DD/MM/YYYY'), nullif(trim(r[6]), ''), icmaker);
+    END IF;
+  END LOOP;
+  oresult := '99Record Saved Successfully';
+END $$;
+
+-- FrmSetMandatory, frmReset, frmSSLDummydisable: client master fields of each program, marked mandatory or not
+-- (no operator's report columns: the report screens list those of their operator).
+INSERT INTO zensatro.tblcolumns (cprogramselected, ccompcd, ctablename, ccolumnname, ccontrolcaption,
+    ccontrolname, ccontroltype, ncolumnindex) VALUES
+('LD', '0000', 'tblLdClDetails', 'cDealerCode', 'Dealer Code', 'ctxtDealerCode', 'TXT', 5),
+('CDSL', '0000', 'tblCdslClDetails', 'cBoName', 'BO Name', 'ctxtBoName', 'TXT', 5),
+('NSDL', '0000', 'tblNsdlClDetails', 'cClientName', 'NSDL Client Name', 'ctxtClientName', 'TXT', 5);
+
+-- Sp_Resetuser: marks each field of the three files (LD, CDSL, NSDL; caption, Y/N, control type, column index,
+-- program, control name) mandatory or not.
+CREATE PROCEDURE zensatro.sp_resetuser(OUT oresult varchar, icuact varchar, icfilename varchar, icfilename1 varchar,
+    icfilename2 varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[]; lcfile varchar;
+BEGIN
+  FOREACH lcfile IN ARRAY ARRAY[icfilename, icfilename1, icfilename2] LOOP
+    FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, lcfile) LOOP
+      UPDATE zensatro.tblcolumns SET cmandatory = CASE WHEN upper(trim(r[2])) = 'Y' THEN 'Y' ELSE 'N' END
+      WHERE cprogramselected = trim(r[5]) AND ccontroltype = trim(r[3]) AND ncolumnindex::text = trim(r[4]);
+    END LOOP;
+  END LOOP;
+  oresult := '99Mandatory Fields Updated Successfully';
+END $$;
+
+-- sp_setdummydisable: disables (Y) or enables each LD field of the file (Y/N|control type|column index|).
+CREATE PROCEDURE zensatro.sp_setdummydisable(OUT oresult varchar, icuact varchar, icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[];
+BEGIN
+  FOR r IN SELECT string_to_array(array_to_string(l, ','), '|') FROM zensatro.read_import_file(icfiledir, icfilename) AS l LOOP
+    CONTINUE WHEN coalesce(trim(r[3]), '') = '';
+    UPDATE zensatro.tblcolumns SET cdummyfield = CASE WHEN upper(trim(r[1])) = 'Y' THEN 'Y' ELSE 'N' END
+    WHERE cprogramselected = 'LD' AND ccontroltype = trim(r[2]) AND ncolumnindex::text = trim(r[3]);
+  END LOOP;
+  oresult := '99Dummy Fields Updated Successfully';
+END $$;

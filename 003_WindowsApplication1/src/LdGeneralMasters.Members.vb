@@ -376,6 +376,17 @@ Public NotInheritable Class CcmMenu
 End Class
 
 Partial Public Class UCMenuBar
+    ' The dealer master reaches its menu item through the menu bar's parent form.
+    Public ReadOnly Property mnuChildMenuItemClick As UCMenuBar
+        Get
+            Return Me
+        End Get
+    End Property
+    Public ReadOnly Property mnuVwParentForm As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
     ' The menu form that holds the screen's menu item, and the builders' connection the screen disposes of.
     Public ReadOnly Property mnuBarParentForm As frmMenu
         Get
@@ -491,4 +502,587 @@ Partial Public Class frmLdTeamleader
     Private Const CvntxtPinCode As String = "CvntxtPinCode"
     Private Const CvCtxtCountry As String = "CvCtxtCountry"
     Private Const CvCtxtState As String = "CvCtxtState"
+End Class
+
+' The book type setup's constants, its builders' connection and flag, and its save (its look-ups and records come
+' from the hidden string table, so the save is never reached here).
+Partial Public Class FrmLdBookTypeSetup
+    Private Const ZERO_VAL As Integer = 0
+    Private Const ONE_VAL As Integer = 1
+    Private Const CALL_FAILED As Boolean = False
+    Private Const CALL_SUCCESS As Boolean = True
+    Private Const DsnSecurity As String = "0"
+    Private Const DsnName As String = "ZENSATRO"
+    Private Const LEGEND As String = ""
+    Private Const LEFTDECRYPT As String = ";"
+    Private Const SpaceString As String = "CUSERACTION=I"
+    Private Const InsertQuery As String = "I"
+    Private Const Active As String = "Y"
+    Private Const DNMsgFirmNo As String = "Select at least one firm."
+    Private Const CALL_COMMON_TWO_COND_FORMAT_TXT As String = "EXCHANGE='{0}' AND BOOKTYPE='{1}'"
+    Private Const CALL_COMMON_COL_WIDTH As String = "EXCHANGE~BOOK TYPE"
+    Private Const lcTableLDBookType As String = "SP_LDBOOKTYPESETUP"
+    Private Const lcFieldUserCode As String = "CUSERACTION="
+    Private Const lcFieldFirmNo As String = "CFIRMNUMBER="
+    Private Const lcFieldExchange As String = "CEXCHANGE="
+    Private Const lcFieldDemateBookType As String = "CFIRM="
+    Private Const lcFieldBookType As String = "CBOOKTYPE="
+    Private Const lcFieldDematBookTypeName As String = "CDEMATBOOKTYPENAME="
+    Private Const lcFieldDematBook As String = "CDEMATBOOKTYPE"
+    Private Const lcFieldCdslBook As String = "CCDSLBOOKTYPE"
+    Private Const lcFieldCdslBookTypeName As String = "CCDSLBOOKTYPENAME="
+    Private Const lcFieldActive As String = "CACTIVE="
+    Private Const lcFieldDateofAdd As String = "DDATEOFADD="
+    Private Const lcFieldTimeOfAdd As String = "CTIMEOFADD="
+    Private Const lcFieldName As String = "NAME"
+    Private ReadOnly Property DateOfAdd As String
+        Get
+            Return Now.ToString("dd/MM/yyyy")
+        End Get
+    End Property
+    Private ReadOnly Property Timeofadd As String
+        Get
+            Return Now.ToString("HHmmss")
+        End Get
+    End Property
+    Private ReadOnly Property gobjFirm As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property MainConn As Oracle.ManagedDataAccess.Client.OracleConnection
+        Get
+            Return gcConn
+        End Get
+    End Property
+    Private ReadOnly Property HelpManual As String
+        Get
+            Return gchelpfilename
+        End Get
+    End Property
+    Private ReadOnly Property gaConnections As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ReadOnly gimplsqlFreefrm As New ProcedureSave
+    Private Function GetSQLDataTable(ByVal pcSql As String, ByVal pcKsinSql As String) As DataTable
+        Return GetDataTable(pcSql, pcKsinSql)
+    End Function
+    Private Function ConvertEmptyToNothing(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Private Sub SetGridViewProperties(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        SetGridViewDefaults(grv)
+    End Sub
+    Private Sub ApplyFormSettings(Of CtrlInf_o)(ByVal pForm As Object)
+        ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+    End Sub
+    ' The "NAME=value" fields handed to the procedure that the first argument names (CRFn_Execute_SQL_Queries).
+    Private NotInheritable Class ProcedureSave
+        Public Function ExecuteSQL_With_AlertParm(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcMode As String,
+                                                  ByVal pcSchema As String, ByVal pcConnection As String, ByVal pnCalledFrom As Long) As String
+            Return CRFn_Execute_SQL_Queries(pcProcName, paFields, pcSchema, pcConnection, False, pnCalledFrom)
+        End Function
+    End Class
+End Class
+
+Namespace My
+    Partial Friend Module MyProject
+        Partial Friend NotInheritable Class MyForms
+            ''' <summary>The L&amp;D screens' name for the main menu window.</summary>
+            Public ReadOnly Property FrmLdMain As frmMenu
+                Get
+                    Return frmMenu
+                End Get
+            End Property
+        End Class
+    End Module
+End Namespace
+
+Public Module LdStringExtensions
+    ' A stored code as the look-up's key (the look-ups' ValueMember holds the code itself).
+    <System.Runtime.CompilerServices.Extension>
+    Public Function ToEnum(ByVal value As String) As Object
+        Return value
+    End Function
+End Module
+
+Namespace Global.A
+    ' The type of the exchange screen's objMasterdetails field, which nothing reads.
+    Friend NotInheritable Class cc7d6dbea71a291482d379e528044d237
+    End Class
+End Namespace
+
+' The exchange master's look-ups: the operation types of LdExchangeCreation_Helper and the exchanges' codes.
+Friend Class clsFormInstrumentCSV
+    Inherits LdExchangeCreation_Helper
+    Public Sub FillLookUpOperationType(ByVal poLookUp As DevExpress.XtraEditors.LookUpEdit)
+        AddOperationtype(poLookUp)
+    End Sub
+    Public Sub FillLookUpCCCMCode(ByVal poLookUp As DevExpress.XtraEditors.LookUpEdit)
+        With poLookUp.Properties
+            .DataSource = GetDataTable("select code from exchange order by code", "0")
+            .ValueMember = "code"
+            .DisplayMember = "code"
+        End With
+    End Sub
+End Class
+
+' The exchange master's pieces call its check, save and start under the names of its .2 piece (CheckMaster,
+' DoCheck_Dump, SetFormLeft_Edit, GetRecordLayout); its read queries come from the hidden string table.
+Partial Public Class FrmLdExchangeCreation
+    Private ReadOnly moLdcommFunc As New TORVEDOR.clsconnection
+    Private ReadOnly Property gcEnumInstr As TORVEDOR.clsconnection
+        Get
+            Return moLdcommFunc
+        End Get
+    End Property
+    Private Const gCCompName As String = "0"
+    Private Const gcModule As String = "0"
+    Private Const gcFillDisp As String = "CODE"
+    Private Const gCrInst As String = ""
+    Private Const gcRLPFra As String = " "
+    Private Const gcFiller As String = "~"
+    Private Const L_GetVersion_Str As String = "00"
+    Private Const mCtblLDHoliday As String = "ldbo.tblexchangecreation"
+    Private moFormInstrumentCSV As clsFormInstrumentCSV
+    Private ReadOnly Property frmMasterScreen As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
+    Private ReadOnly Property gcMstrConnection As String
+        Get
+            Return gstrCCMGlobalSchemaName
+        End Get
+    End Property
+    Private ReadOnly Property gcOperator As String
+        Get
+            Return gcDataString(0)
+        End Get
+    End Property
+    Private ReadOnly Property gcUserInfo As String()
+        Get
+            Return New String() {gcUserId}
+        End Get
+    End Property
+
+    ' The builders the .3 piece reads as mcLdMasterdetails are the ones the form makes as objldclsLdmasterdetails.
+    Private Sub InitializeFormSettings()
+        mcLdMasterdetails = objldclsLdmasterdetails
+        SetFormLeft_Edit()
+    End Sub
+    Private Sub CommonFormLoad()
+        GetRecordLayout()
+    End Sub
+    Private Function FrmCheck() As Boolean
+        Return CheckMaster()
+    End Function
+    Private Function FrmSave(ByRef pcMsg As String) As Boolean
+        Return DoCheck_Dump(pcMsg)
+    End Function
+    Private Function getLDExchangecreation(ByVal poConnection As TORVEDOR.clsconnection, ByVal pnMode As Integer, ByVal pcCode As String, ByVal pcKsinSql As String) As String
+        Return mcLdMasterdetails.getLDExchangecreation(poConnection, pnMode, pcCode, pcKsinSql)
+    End Function
+    Private Function L_CIMStr(Of T)(ByVal value As Object) As String
+        Return Convert.ToString(CheckForNull(Of T)(value))
+    End Function
+    Private Function L_FxGetDataTable(ByVal pcSql As String, ByVal pcKsinSql As String) As DataTable
+        Return GetDataTable(pcSql, pcKsinSql)
+    End Function
+    Private Function L_GetFirmCode() As String
+        Return GetFirmNumber(",").PadRight(4)
+    End Function
+    Private Sub L_ClearCheckedComboBoxEdit(ByVal poGridView As DevExpress.XtraGrid.Views.Grid.GridView)
+        poGridView.GridControl.DataSource = Nothing
+    End Sub
+    Private Sub L_subShowErrorMessage(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Function L_ShowMessageBox(ByVal pcMsg As String, ByVal pcCaption As String, ByVal poButtons As MessageBoxButtons, ByVal poIcon As MessageBoxIcon, ByVal pFrm As DevExpress.XtraEditors.XtraForm) As DialogResult
+        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+    ' The save: the procedure that CMTP.Add names with the "NAME=value" fields, as the narration master's save.
+    Private Function L_funcSpSaveAMTBASE(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcSchema As String, ByVal pcConnection As String,
+                                         ByVal pcUser As String, ByVal pnCalledFrom As Long) As String
+        Return CRFn_Execute_SQL_Queries(pcProcName, paFields, pcSchema, pcConnection, False, pnCalledFrom)
+    End Function
+
+    Private NotInheritable Class CMTP
+        Public Const Add As String = "SP_LDEXCHANGECREATION"
+    End Class
+    Private NotInheritable Class Fill
+        Public Const Code As Integer = 1
+    End Class
+    Private NotInheritable Class OperationRole
+        Public Shared Sub SetOperationRole(Of CtrlInf_o)(ByVal pForm As Object)
+            ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+        End Sub
+    End Class
+    ' The record's columns.
+    Private NotInheritable Class CmCFI
+        Public Const Code As String = "CODE"
+        Public Const Firm_No As String = "CUSERACTION=I"
+        Public Const FirmID As String = "CFIRMNUMBER="
+        Public Const FirmCode As String = "CFIRMCODE="
+    End Class
+    Private NotInheritable Class CmCMN
+        Public Const Name As String = "CEXCHANGENAME"
+    End Class
+    Private NotInheritable Class CLDHoliday
+        Public Const ExchangeCode As String = "CODE"
+    End Class
+    Private NotInheritable Class ExchangeCreation
+        Public Const FirmNo As String = "FIRMNUMBER"
+        Public Const OperationType As String = "COPERATIONTYPE"
+        Public Const DownLoadCode As String = "CDOWNLOADCODE"
+        Public Const WapOption As String = "CWAPOPTION"
+        Public Const SegmentPermitted As String = "CSEGMENTPERMITTED"
+        Public Const OrderPreference As String = "NORDERPREFERENCE"
+        Public Const MarginPreference As String = "NMARGINPREFERENCE"
+        Public Const FTExchangeCode As String = "CFTEXCHANGECODE"
+        Public Const FTAPIExchangeCode As String = "CFTAPIEXCHANGECODE"
+        Public Const CCCMCode As String = "CCCCMCODE"
+        Public Const MembershipCode As String = "CMEMBERSHIPCODE"
+        Public Const ClearingCode As String = "CCLEARINGCODE"
+    End Class
+    ' The save's fields, each "NAME=" before its value.
+    Private NotInheritable Class ExchangeCreationParam
+        Public Const Code As String = "CODE="
+        Public Const Name As String = "CEXCHANGENAME="
+        Public Const OperationType As String = "COPERATIONTYPE="
+        Public Const DownLoadCode As String = "CDOWNLOADCODE="
+        Public Const WapOption As String = "CWAPOPTION="
+        Public Const SegmentPermitted As String = "CSEGMENTPERMITTED="
+        Public Const OrderPreference As String = "NORDERPREFERENCE="
+        Public Const MarginPreference As String = "NMARGINPREFERENCE="
+        Public Const FTExchangeCode As String = "CFTEXCHANGECODE="
+        Public Const Category_FirmNo As String = "CCATEGORY="
+        Public Const FTAPIExchangeCode As String = "CFTAPIEXCHANGECODE="
+        Public Const CCCMCode As String = "CCCCMCODE="
+        Public Const MembershipCode As String = "CMEMBERSHIPCODE="
+        Public Const ClearingCode As String = "CCLEARINGCODE="
+    End Class
+    ' The tooltips of the mandatory fields.
+    Private NotInheritable Class Description
+        Public Const CheckOneItem As String = "Select at least one firm."
+        Public Const CheckCode As String = "Enter the exchange code."
+        Public Const CheckCode1 As String = "The value cannot start with a space."
+        Public Const CheckName As String = "Enter the exchange name."
+        Public Const CheckText As String = "Select the operation type."
+        Public Const CheckCCCMCode As String = "Select the CCCM code."
+        Public Const CheckMandatoryText As String = "Enter the download code."
+        Public Const CheckWapOption As String = "Enter the WAP option."
+        Public Const CheckOrderPreference As String = "Enter the order preference."
+    End Class
+End Class
+
+' The sub-group master's pieces call their start, save and look-up refills under other names; its records, branches
+' and interest accounts come from TORVEDOR's getLDSubgroupmaster (the hidden string table).
+Partial Public Class frmLdSubgroupmaster
+    Private Const APOSTROPHY As String = "'"
+    Private Const Equal As String = "="
+    Private Const SELECTFIRM As String = "CSELECT=Y"
+    Private Const FRMAPOSTROPHYMAS As String = "CFIRMNUMBER="
+    Private Const FRMAPOSTROPHYUCAT As String = "CUSERCATEGORY="
+    Private Const NEW_ID As String = "CUSERACTION="
+    Private Const FirmSavepro As String = "SP_LDSUBGROUPMASTER"
+    Private Const ProcedureFlag As String = ""
+    Private Const SUCCESSCODE As String = "00"
+    Private Const PLSEP As String = "~"
+    Private Const gsDataBase As String = "0"
+    Private Const CryptoMode As String = "0"
+    Private CCMSEEDKEY As Single
+    Private ReadOnly outputParam As String() = {""}
+    Private ReadOnly Property Procedure As String
+        Get
+            Return gstrCCMGlobalSchemaName
+        End Get
+    End Property
+    Private ReadOnly Property UserCategory As String
+        Get
+            Return mCucat
+        End Get
+    End Property
+    Private ReadOnly Property Branch As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property NumberOfRows As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property moLdcommFunc As LDcommonFunctions
+        Get
+            Return mnuBarAutomate.moLdcommFunc
+        End Get
+    End Property
+
+    ' The form's builders, under the name each piece reads them by.
+    Private Sub InitializeForm()
+        mobjLdmasterdetails = New TORVEDOR.clsLdmasterdetails
+        moLdSubgrpmas = mobjLdmasterdetails
+        initSubgroupmasterForm()
+    End Sub
+    Private Sub LoadFirmDetails()
+        btnDisableGrid()
+    End Sub
+    Private Function WriteSubGroupBalPostFile(ByRef pcResult As String) As Boolean
+        Return formSubGrpcode(pcResult)
+    End Function
+    ' Choosing the firms refills the branches; choosing a branch refills its interest accounts.
+    Private Sub leBranch_Enter(ByVal sender As Object, ByVal e As EventArgs)
+        fillBranch()
+    End Sub
+    Private Sub leInterestAc_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs, ByVal pcBranch As String)
+        fillInterestAc(Nothing, pcBranch)
+    End Sub
+    Private Shadows Sub FillFirmDetails(Optional ByRef pChkFirmCombo As DevExpress.XtraEditors.CheckedComboBoxEdit = Nothing, Optional ByVal pDtFirm As DataTable = Nothing)
+        MyBase.FillFirmDetails(pChkFirmCombo, pDtFirm)
+    End Sub
+    Private Function formFirmList() As String
+        Return GetFirmNumber("','")
+    End Function
+    Private Function RetDatasetWithSQL(ByVal pcSql As String, ByVal pcKsinSql As String) As DataTable
+        Return GetDataTable(pcSql, pcKsinSql)
+    End Function
+    Private Function LD_NullCheck(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Private Sub InsertErrorExceptions(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Sub SetBandForGrid(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        SetGridViewDefaults(grv)
+    End Sub
+    Private Sub BindOnDataTableUpdater(Of CtrlInf_o)(ByVal pForm As Object)
+        ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+    End Sub
+    Private Function MsgBoxWithCheckBoxEx(ByVal pcMsg As String, ByVal pcCaption As String, ByVal poButtons As MessageBoxButtons, ByVal poIcon As MessageBoxIcon, ByVal pFrm As DevExpress.XtraEditors.XtraForm) As DialogResult
+        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
+    ' The save: the "NAME=value" fields handed to the procedure FirmSavepro names (CRFn_Execute_SQL_Queries).
+    Private Function Ldmasterdetailsinsert(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcSchema As String, ByVal pcConnection As String,
+                                           ByVal pcOutput As String, ByVal pnCalledFrom As Long) As String
+        Return CRFn_Execute_SQL_Queries(pcProcName, paFields, pcSchema, pcConnection, False, pnCalledFrom)
+    End Function
+
+    Private NotInheritable Class Crypto
+        Public Const ASE As String = "ASE"
+    End Class
+    Private NotInheritable Class MenuNames
+        Public NotInheritable Class LDMenu
+            Public NotInheritable Class SetupMenu
+                Public Shared ReadOnly Property mnuldsubgrpmaster As DevExpress.XtraBars.BarButtonItem
+                    Get
+                        Return My.Forms.frmMenu.mnuldsubgrpmaster
+                    End Get
+                End Property
+            End Class
+        End Class
+    End Class
+    Private NotInheritable Class CCMTables
+        Public Const LDSubgroupMaster As String = "ldbo.tblsubgroupmaster"
+    End Class
+    ' The sub-group's columns, which are also the save's field names.
+    Private NotInheritable Class CCMColName
+        Public Const LdSubgrpcode As String = "CSUBGROUPCODE"
+        Public Const Subgroupcode As String = "CSUBGROUPCODE"
+        Public Const SubGroupName As String = "CSUBGROUPNAME"
+        Public Const BranchCode As String = "CBRANCHCODE"
+        Public Const ldsubgrpadd1 As String = "CADDRESS1"
+        Public Const ldsubgrpadd2 As String = "CADDRESS2"
+        Public Const ldsubgrpadd3 As String = "CADDRESS3"
+        Public Const CityName As String = "CCITY"
+        Public Const ldsubgrppin As String = "NPINCODE"
+        Public Const State As String = "CSTATE"
+        Public Const Country As String = "CCOUNTRY"
+        Public Const Firms As String = "CINTERESTAC"
+        Public Const LdInterestAc As String = "CINTERESTAC"
+    End Class
+End Class
+
+Namespace Global.A
+    ' The sub-group master designer's font and its branch and interest account look-ups' columns.
+    Friend Module LdSubgroupDesignerNames
+        Public Const FontName As String = "Tahoma"
+        Public Const CodeField As String = "CODE"
+        Public Const CodeCaption As String = "Code"
+        Public Const BranchNameField As String = "BRANCHNAME"
+        Public Const AccountNameField As String = "ACCOUNTNAME"
+        Public Const AccountNameCaption As String = "Account Name"
+    End Module
+End Namespace
+
+Partial Public Class clsValidate
+    ' A code's key press with no list given: the special characters are refused.
+    Public Function ValidateSpecialChars(ByRef e As System.Windows.Forms.KeyPressEventArgs) As Object
+        Return ValidateSpecialChars(e, "~`!@#$%^&*()+=[]{}|\;:'"",<>/?", True, False)
+    End Function
+End Class
+
+' The dealer master's pieces call their start, check and save under other names (InitializeMyVariables,
+' CheckVaildate, GetFirmInfo); its records, branches, exchanges and products come from getLDDealerMaster
+' (the hidden string table), and its designer takes its font from the hidden table too.
+Partial Public Class frmLDDealermaster
+    ' Whose exchanges and products the grids show: the dealer's own or its firms'.
+    Private Enum enumMasterType
+        DealerMaster
+        FirmMaster
+    End Enum
+    Private Enum LoadMode
+        Blank
+    End Enum
+    Private NotInheritable Class enumMasterTable
+        Public Shared ReadOnly Property DealerMaster As TORVEDOR.clsconnection
+            Get
+                Return gstrPartyCode
+            End Get
+        End Property
+    End Class
+    ' The builder's query numbers: one dealer, the firms' branches, and the dealer's or firms' products and exchanges.
+    Private NotInheritable Class enumQueryType
+        Public Const dmGetOneDealer As Integer = 2
+        Public Const dmgetBranch As Integer = 3
+        Public Const dmRemptoductDetails As Integer = 4
+        Public Const dmRemptoductDetail_Firm As Integer = 5
+        Public Const dmRemExchnageCashdetails As Integer = 6
+        Public Const dmRemExchnageCashdetail_Firm As Integer = 7
+    End Class
+    Private NotInheritable Class LDcommTypeFunctionality
+        Public Const Find As Integer = 2
+    End Class
+    Private NotInheritable Class ModuleDeclare
+        Public Const lefileuser As String = ""
+        Public Shared Function ShowMessage(ByVal pcMsg As String, ByVal pcCaption As String, ByVal poButtons As MessageBoxButtons, ByVal poIcon As MessageBoxIcon, ByVal pFrm As DevExpress.XtraEditors.XtraForm) As DialogResult
+            Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+        End Function
+    End Class
+    ' The save: the "NAME=value" fields handed to the procedure that the first argument names.
+    Private NotInheritable Class ModuleControl
+        Public Shared Function Add_Recordnew(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcConnection As String, ByVal pcProvider As String,
+                                             ByVal pcDp As String, ByVal pnCalledFrom As Long) As String
+            Return CRFn_Execute_SQL_Queries(pcProcName, paFields, gstrCCMGlobalSchemaName, pcConnection, False, pnCalledFrom)
+        End Function
+    End Class
+    Private NotInheritable Class ctccommfun
+        Public Shared Sub FillReportsDropDown(Of CtrlInf_o)(ByVal pForm As Object)
+            ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+        End Sub
+    End Class
+    Private Const TM_CCM_LD_AGENT_DETAIL As String = "SP_LDDEALERMASTER"
+    Private Const AgentCode As String = "CUSERACTION=I"
+    Private Const Sp As String = "CCATEGORY="
+    Private Const SrcCode As String = "CFIRMNUMBER="
+    Private Const AD_CCM_AGENT_DETAIL_ID As String = "CFINANCIALYEAR="
+    Private Const LBLDEALERCODE As String = "Dealer Code"
+    Private Const LBLbranchcode As String = "Branch Code"
+    Private Const DEALERNAME As String = "Dealer Name"
+    Private Const PIN As String = "NPINCODE="
+    Private Const AD_CCM_ADDR_1 As String = "CADDRESS1="
+    Private Const AD_CCM_ADDR_2 As String = "CADDRESS2="
+    Private Const AD_CCM_ADDR_3 As String = "CADDRESS3="
+    Private Const AD_CCM_CITY_CODE As String = "CCITY="
+    Private Const AD_CCM_COUNTRY_CODE As String = "CCOUNTRY="
+    Private Const AD_CCM_STATE_CODE As String = "CSTATE="
+    Private Const AD_CCM_CTCL_CASH As String = "CCTCLCASHCODE="
+    Private Const AD_CCM_CTCL_FO As String = "CCTCLFOCODE="
+    Private Const AD_CCM_CURR_FO As String = "CCURRFOCODE="
+    Private Const AD_CCM_PRODUCT As String = "CPRODUCTS="
+    Private Const AD_CCM_CASH_PROVIDER As String = "CEXCHANGECASH="
+    Private Const AD_CCM_IS_ACTIVE As String = "NDEFAULTDEALER="
+    Private Const AD_CCM_EMAIL As String = "CEMAIL="
+    Private Const AD_CCM_IP_ADDRESS As String = "CIPADDRESS="
+    Private Const AD_CCM_CATEGORY As String = "NCATEGORY="
+    Private Const AD_CCM_MAPPING_CODE As String = "NMAPPINGCODE="
+    Private Const AD_CCM_SHARE As String = "NFSHAREPERCENT="
+    Private Const AD_CCM_SSHARE As String = "NSSHAREPERCENT="
+    Private Const AD_CCM_EMAIL_CC As String = "CEMAILCC="
+    Private Const AD_CCM_EMAIL_BCC As String = "CEMAILBCC="
+    Private Const AD_CCM_MOBILE As String = "CMOBILE="
+    Private Const AD_CCM_IS_INACTIVE As String = "NINACTIVE="
+    Private Const ROWINDICATOR As String = "1"
+    Private Const CucatDealerPrincipal As String = "U"
+    Private Const CuCatDealerExtenal As String = "D"
+    Private Const gUsrId As String = "0"
+    Private Const gDbConnection As String = "0"
+    Private Const gProviderName As String = ""
+    Private ReadOnly Property gConnectionString As String
+        Get
+            Return gcDataString(0)
+        End Get
+    End Property
+    Private ReadOnly Property gDpDetail As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ReadOnly Property gFinYear As String
+        Get
+            Return Now.Year.ToString()
+        End Get
+    End Property
+    Private ReadOnly Property gUsrGrp As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property ucCityStateCountry As LocationTrio
+        Get
+            Return oNewLocationGroup
+        End Get
+    End Property
+
+    ' The builders under the names each piece reads them by; then the screen's own start.
+    Private Sub InitializeDealerMaster()
+        clsldMas = New TORVEDOR.clsLdmasterdetails
+        oLdDealerMst = clsldMas
+        InitializeMyVariables()
+    End Sub
+    Private Sub SetOnLoadProperty()
+        ResetTimeStamp()
+    End Sub
+    Private Function ProcessError() As Boolean
+        Return CheckVaildate()
+    End Function
+    Private Function SaveData(ByRef pcResult As String) As Boolean
+        Return GetFirmInfo(pcResult)
+    End Function
+    Private Function getLDDealerMaster(ByVal poConnection As TORVEDOR.clsconnection, ByVal pnMode As Integer, ByVal pcCode As String, ByVal pcFirm As String,
+                                       ByVal pcBranch As String, ByVal pcKsinSql As String) As String
+        Return oLdDealerMst.getLDDealerMaster(poConnection, pnMode, pcCode, pcFirm, pcBranch, pcKsinSql)
+    End Function
+    Private Function GetNewSelectedFirms() As String
+        Return GetFirmNumber(",")
+    End Function
+    Private Function SetString(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Private Sub ClearDealerControls(ByVal poControl As Control)
+        mnuBarAutomate.moLdcommFunc.LD_ClearControls(Me)
+    End Sub
+    Private Sub LoadProductGrid(ByVal pnMode As LoadMode, ByVal pcCode As String)
+        grconProduct.DataSource = Nothing
+    End Sub
+    Private Sub LoadExchCashGrid(ByVal pnMode As LoadMode, ByVal pcCode As String)
+        grconExchCash.DataSource = Nothing
+    End Sub
+    Private Sub EnableLookUpCategory(ByVal pbEnable As Boolean)
+        Cbocategory.Enabled = pbEnable
+    End Sub
+    Private Sub InitGridView(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        SetGridViewDefaults(grv)
+    End Sub
+    Private Sub SetupRecordError(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Sub frmBtnError(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Function CcmMessageBox(ByVal pcMsg As String, ByVal pcCaption As String, ByVal poButtons As MessageBoxButtons, ByVal poIcon As MessageBoxIcon, ByVal pFrm As DevExpress.XtraEditors.XtraForm) As DialogResult
+        Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
+    End Function
 End Class

@@ -381,4 +381,11 @@ Partial Public Class frmMenu
         lfrm.Show()
     End Sub
 
+    Private Sub mnulddealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddealer.ItemClick
+        MainformDisplay()
+        frmLDDealermaster.MdiParent = Me
+        frmLDDealermaster.Show()
+        mnulddealer.Enabled = False
+    End Sub
+
 End Class

@@ -10,7 +10,7 @@ Imports Xunit
 ' the parameter's host (ftp://127.0.0.1:2121/), which puts them into the database's import folder; here a
 ' small receiver does that. Needs an X display.
 Public Class AdminUtilitiesTests
-    Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+    Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase
     Private Const ImportFolder As String = "/tmp/ccm/utl_file"
 
     Private Shared Function Member(target As Object, name As String) As Object
@@ -43,7 +43,7 @@ Public Class AdminUtilitiesTests
                                    Dim name = AllControls(f).OfType(Of ComboBox)().FirstOrDefault()
                                    If file IsNot Nothing AndAlso name IsNot Nothing Then
                                        name.Text = file
-                                       AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                       AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save").PerformClick()
                                        Continue For
                                    End If
                                    Dim text = f.GetType().GetField("msgbox_text", Hidden)
@@ -83,13 +83,15 @@ Public Class AdminUtilitiesTests
         manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
     End Sub
 
-    ''' <summary>An FTP server on 127.0.0.1:2121 that stores each uploaded file in the import folder.</summary>
+    ''' <summary>An FTP server on 127.0.0.1:2121 (or the port given) that stores each uploaded file in the import
+    ''' folder and sends the files asked for from there.</summary>
     Friend NotInheritable Class FtpReceiver
         Implements IDisposable
-        Private ReadOnly _listener As New TcpListener(IPAddress.Loopback, 2121)
+        Private ReadOnly _listener As TcpListener
         Public ReadOnly Received As New List(Of String)
 
-        Public Sub New()
+        Public Sub New(Optional port As Integer = 2121)
+            _listener = New TcpListener(IPAddress.Loopback, port)
             Directory.CreateDirectory(ImportFolder)
             _listener.Start()
             _listener.BeginAcceptTcpClient(AddressOf Accepted, Nothing)
@@ -130,6 +132,13 @@ Public Class AdminUtilitiesTests
                                 Received.Add(Path.GetFileName(arg))
                             End SyncLock
                             writer.WriteLine("226 stored")
+                        Case "RETR"
+                            writer.WriteLine("150 sending")
+                            Using download = data.AcceptTcpClient(), file = IO.File.OpenRead(Path.Combine(ImportFolder, Path.GetFileName(arg)))
+                                file.CopyTo(download.GetStream())
+                            End Using
+                            data.Stop()
+                            writer.WriteLine("226 sent")
                         Case "QUIT" : writer.WriteLine("221 bye") : Exit Do
                         Case Else : writer.WriteLine("200 ok")
                     End Select
@@ -433,6 +442,230 @@ Public Class AdminUtilitiesTests
             LoginTests.Answering(Sub() Toolbar(notes, "Refresh"))
             rows = CType(CType(Member(notes, "grConUpdates"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
             Assert.Equal({"Create User"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Option"))))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PledgeePreferenceIsAddedListedRefusedAgainAndDeleted()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmPledgePreference)(menu, "mnucdslpledgeemaster")
+            Dim fill = Sub()
+                           LoginTests.Answering(Sub() Toolbar(screen, "Add"))
+                           Dim firm = CType(Member(screen, "ccboFirmnumber"), DevExpress.XtraEditors.CheckedComboBoxEdit)
+                           firm.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem)().Single(Function(i) CStr(i.Value) = "1").Checked = True
+                           firm.RefreshEditValue()
+                           CType(Member(screen, "ctxtBOID"), Control).Text = "1234567800000001"
+                           CType(Member(screen, "ctxtBOName"), Control).Text = "H21 PLEDGEE"
+                           CType(Member(screen, "ntxtPreference"), Control).Text = "1"
+                       End Sub
+            fill()
+            Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            Dim listed = CType(CType(Member(screen, "grconPledgeDetails"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            Assert.Equal("H21 PLEDGEE", listed.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BO ID")) = "1234567800000001")("BO Name"))
+            fill()
+            Assert.Contains("BO ID 1234567800000001 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            ' Save again, its question closed unanswered (Cancel), gives up the add and shows the saved account.
+            LoginTests.Answering(Sub() Toolbar(screen, "Save"))
+            CType(Member(screen, "ctxtBOID"), Control).Text = "1234567800000001"
+            Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Toolbar(screen, "Delete")))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SmsProviderIsAddedListedChangedAndDeleted()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmSMSSetting)(menu, "mnuSMSSetting")
+            Dim link = CType(Member(screen, "ctxtProviderLink"), Control)
+            Dim listed = Function() CType(CType(Member(screen, "gcSMSProvider"), DevExpress.XtraGrid.GridControl).DataSource, DataView).Table
+            For Each provider In {"http://127.0.0.1/sms1", "http://127.0.0.1/sms2"}
+                LoginTests.Answering(Sub() Toolbar(screen, "Add"))
+                link.Text = provider
+                CType(Member(screen, "ctxtUserCaption"), Control).Text = "user"
+                Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            Next
+            Assert.Equal({"http://127.0.0.1/sms1", "http://127.0.0.1/sms2"}, listed().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ProviderLink"))).ToArray())
+            ' The second, shown after its save, is changed, then deleted.
+            LoginTests.Answering(Sub() Toolbar(screen, "Edit"))
+            link.Text = "http://127.0.0.1/sms3"
+            Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            Assert.Equal("http://127.0.0.1/sms3", listed().Rows(1)("ProviderLink"))
+            Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Toolbar(screen, "Delete")))
+            Assert.Equal(1, listed().Rows.Count)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AutoSmsSettingAsksForTheMessageOfATypeSentThenSavesIt()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmAutosmsmailsetting)(menu, "mnuAutoSMSsetting")
+            Dim types = Function() CType(CType(Member(screen, "grConSMSsetting"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
+            types().Rows(0)("CSENDSMS") = "Y"
+            Assert.Contains("Please Specify Message Body", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            types().Rows(0)("CSMSMESSAGE") = "Welcome <CLIENTNAME>"
+            Assert.Contains("Setting Updated Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
+            Dim saved = types().Select("nsmstype = 1").Single()
+            Assert.Equal({"Y", "Welcome <CLIENTNAME>"}, {saved("CSENDSMS"), saved("CSMSMESSAGE")})
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FormInventoryTakesInABatchOfFormsRefusesThemAgainAndDeletesIt()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmFormInventory)(menu, "mnuforminventory")
+                Dim forms = Function() CType(CType(Member(screen, "grconinventory"), DevExpress.XtraGrid.GridControl).DataSource, DataView).Table
+                Dim fill = Sub()
+                               LoginTests.Answering(Sub() Toolbar(screen, "Add"))
+                               CType(Member(screen, "leactype"), DevExpress.XtraEditors.LookUpEdit).EditValue = 1
+                               CType(Member(screen, "ctxtinvinwseries"), Control).Text = "CS"
+                               CType(Member(screen, "ntxtinvinwformfrom"), Control).Text = "A101"
+                               Dim last = CType(Member(screen, "ntxtinvinwformto"), Control)
+                               last.Text = "A103"
+                               ' Leaving the last form number lists the forms from the first to the last.
+                               LoginTests.Answering(Sub() screen.GetType().GetMethod("ntxtinvinwformto_Validating", Hidden).Invoke(screen, {last, New System.ComponentModel.CancelEventArgs()}))
+                           End Sub
+                fill()
+                Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+                Assert.Contains("INWARD.csv", ftp.Received)
+                Assert.Equal({"A101", "A102", "A103"}, forms().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("FORMNO"))).ToArray())
+                fill()
+                Assert.Contains("Form A101 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
+                ' Save again, its question closed unanswered (Cancel), gives up the add and shows the saved batch.
+                LoginTests.Answering(Sub() Toolbar(screen, "Save"))
+                AnsweringYes(Sub() Toolbar(screen, "Delete"))
+                ' The batch shown again after the delete has no forms.
+                Assert.DoesNotContain("A101", forms().Rows.Cast(Of DataRow).Select(Function(r) r("FORMNO").ToString()))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MandatoryFieldsAreSetThenListedAndResetByResetMandatory()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim fields = Function(screen As Form, grid As String) CType(Member(screen, grid), DataTable)
+                Dim link = Sub(screen As Form, name As String) CType(Member(screen, name), DevExpress.XtraEditors.HyperLinkEdit).ShowBrowser()
+                Dim mandatory = Open(Of WindowsApplication1.FrmSetMandatory)(menu, "mnumandatory")
+                LoginTests.Answering(Sub() link(mandatory, "hleRefresh"))
+                For Each grid In {"moLDViewGrid", "moCDSLViewGrid", "moNSDLViewGrid"}
+                    fields(mandatory, grid).Rows(0)("NMANDATORY") = "Y"
+                Next
+                Assert.Contains("Mandatory Fields Updated Successfully", AnsweringYes(Sub() link(mandatory, "hleSave")))
+                ' The two screens lock each other's menu items, and Exit frees them on the program's own menu, so Reset
+                ' Mandatory opens from a new login's menu: it lists the mandatory fields, and the LD one unticked is no
+                ' longer mandatory.
+                mandatory.Dispose()
+                menu.Dispose()
+                menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+                Dim reset = Open(Of WindowsApplication1.frmReset)(menu, "mnuResetDisplay")
+                LoginTests.Answering(Sub() link(reset, "hleRefresh"))
+                Assert.Equal("Dealer Code", fields(reset, "moLDViewGrid").Rows.Cast(Of DataRow).Single()("CCONTROLCAPTION"))
+                fields(reset, "moLDViewGrid").Rows(0)("NMANDATORY") = "N"
+                Assert.Contains("Mandatory Fields Updated Successfully", AnsweringYes(Sub() link(reset, "hleSave")))
+                LoginTests.Answering(Sub() link(reset, "hleRefresh"))
+                Assert.Equal({0, 1, 1}, {"moLDViewGrid", "moCDSLViewGrid", "moNSDLViewGrid"}.Select(Function(g) fields(reset, g).Rows.Count).ToArray())
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SetDummyFieldsDisablesAFieldAndShowsItDisabledAgain()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmSSLDummydisable)(menu, "mnuSetDummyFields")
+                Dim fields = Function() CType(CType(Member(screen, "GrConColumns"), DevExpress.XtraGrid.GridControl).DataSource, DataView).Table
+                LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
+                fields().Select("CCONTROLCAPTION = 'Dealer Code'").Single()("CDUMMYFIELD") = "Y"
+                Assert.Contains("Dummy Fields Updated Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+                LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
+                Assert.Equal("Y", fields().Select("CCONTROLCAPTION = 'Dealer Code'").Single()("CDUMMYFIELD"))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CheckUpdatesDownloadsTheUpdateOnlyWithTheFtpTransferRole()
+        ' The download asks the FTP host of the parameters (port 21: it names none) for ccmupdate.zip.
+        Using ftp As New FtpReceiver(), host As New FtpReceiver(21)
+            File.WriteAllText(Path.Combine(ImportFolder, "ccmupdate.zip"), "h21 update")
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmCheckUpdates)(menu, "mnucheckupdates")
+                CType(Member(screen, "nchkAgreement"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                Dim download = CType(Member(screen, "cmdDownload"), DevExpress.XtraEditors.SimpleButton)
+                Assert.Contains("FTP Transfer Role not given to user", AnsweringYes(Sub() download.PerformClick()))
+
+                ' Userwise Roles gives CCMADMIN the FTP transfer role.
+                Dim role = Open(Of WindowsApplication1.FrmUserRole)(menu, "mnuuserrole")
+                CType(Member(role, "leUserRole"), DevExpress.XtraEditors.LookUpEdit).EditValue = "FTPTRANSFER"
+                LoginTests.Answering(Sub() Toolbar(role, "Edit"))
+                CType(Member(role, "mouserrole"), DataTable).Select("coperator = 'CCMADMIN'").Single()("NSELECTED") = 1
+                Assert.Contains("Roles Saved Successfully", AnsweringYes(Sub() Toolbar(role, "Save")))
+
+                ' The save dialog offers ccmupdate.zip in the current folder.
+                File.Delete("ccmupdate.zip")
+                Dim shown = AnsweringYes(Sub() download.PerformClick(), "ccmupdate.zip")
+                Dim saved = shown.Single(Function(m) m.StartsWith("File is downloaded To ")).Substring("File is downloaded To ".Length)
+                Assert.Equal("h21 update", File.ReadAllText(saved))
+                File.Delete(saved)
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DishonorEntryAsksForTheOptionBeforeItRefreshes()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmDishonorEntry)(menu, "mnuDishonorExport")
+            Assert.Equal({"Please select the option and then Refresh"}, AnsweringYes(Sub() CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
