@@ -113,8 +113,8 @@ Public Class ReportsTests
     End Property
 
     ''' <summary>Clicks a report item and gives the screen it opened. frmRptAll's load reads an image name from each of its
-    ''' toolbar's items, which DevExpress's items do not have, and frmcomrpt's constructor names its output lookup's
-    ''' columns from the hidden string table, so each shows the program's error message once (README, report screens).</summary>
+    ''' toolbar's items, which DevExpress's items do not have, so it shows the program's error message once (README, report
+    ''' screens).</summary>
     Private Shared Function OpenReport(Of T As Form)(menu As WindowsApplication1.frmMenu, item As String) As T
         Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
         Application.DoEvents()
@@ -163,7 +163,7 @@ Public Class ReportsTests
     <Theory, MemberData(NameOf(ComRptItems))>
     Public Sub ReportCriteriaScreenOpensForItsMenuItem(item As String, index As Integer)
         Using menu = LoggedInMenu()
-            Dim screen = OpenReport(Of WindowsApplication1.frmcomrpt)(menu, item)
+            Dim screen = Open(Of WindowsApplication1.frmcomrpt)(menu, item)
             Assert.Equal(index, screen.pnMenuIndex)
             Assert.True(screen.Visible)
         End Using
@@ -172,7 +172,7 @@ Public Class ReportsTests
     <Fact>
     Public Sub ReportCriteriaScreenRefusesAnEmptyFromDate()
         Using menu = LoggedInMenu()
-            Dim screen = OpenReport(Of WindowsApplication1.frmcomrpt)(menu, "mnuutireport1")
+            Dim screen = Open(Of WindowsApplication1.frmcomrpt)(menu, "mnuutireport1")
             Dim from = CType(Member(screen, "ddpFromdate"), DevExpress.XtraEditors.DateEdit)
             from.EditValue = Nothing
             Assert.Empty(LoginTests.Answering(Sub() Run(screen, "btnOk_Click", screen, EventArgs.Empty)))
