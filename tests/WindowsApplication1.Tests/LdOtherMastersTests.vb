@@ -37,12 +37,34 @@ Public Class LdOtherMastersTests
     End Function
 
     ''' <summary>Runs the action, answering each message box it shows with the first of these buttons (by its text,
-    ''' e.g. "Yes") that the box offers, else closing it; gives each box's caption and text.</summary>
+    ''' e.g. "Yes") that the box offers, else closing it, and the browse window by double-clicking the first row
+    ''' that holds one of these values; gives each window's caption and text (the export window's: its sheet's texts).</summary>
     Private Shared Function Answering(action As Action, ParamArray answers As String()) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   If TypeOf f Is WindowsApplication1.FrmCommonBrowse Then
+                                       Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Member(f, "grvwBrowse")
+                                       Dim row = Enumerable.Range(0, view.RowCount).Where(Function(r) view.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Any(Function(c) answers.Contains(CStr(view.GetRowCellValue(r, c))))).DefaultIfEmpty(-1).First()
+                                       shown.Add(f.Text)
+                                       If row < 0 Then f.Close() : Continue For
+                                       view.FocusedRowHandle = row
+                                       Dim rows = f.Controls.Find("grconBrowse", True).Single().Controls.OfType(Of DataGridView)().Single()
+                                       GetType(Control).GetMethod("OnDoubleClick", Hidden).Invoke(rows, {EventArgs.Empty})
+                                       Continue For
+                                   End If
+                                   If f.GetType().Name = "FrmSpreadSheet" Then
+                                       Dim sheet As DevExpress.Spreadsheet.Worksheet = CType(Member(f, "SpreadsheetCtrl"), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
+                                       shown.Add(f.Text)
+                                       For r = 1 To 20
+                                           For Each c In "ABCDEF"
+                                               If sheet.Cells(c & r).Value IsNot Nothing Then shown.Add(CStr(sheet.Cells(c & r).Value).Trim())
+                                           Next
+                                       Next
+                                       f.Close()
+                                       Continue For
+                                   End If
                                    Dim all = AllControls(f).ToList()
                                    Dim text = f.GetType().GetField("msgbox_text", Hidden)
                                    shown.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
@@ -125,7 +147,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub CommodityMasterAddsFindsAndDeletesAnItem()
+    Public Sub CommodityMasterAddsBrowsesExportsAndDeletesItems()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuCommoditymaster", Nothing)
@@ -138,20 +160,28 @@ Public Class LdOtherMastersTests
             Member(screen, "leExchange").EditValue = "MCX"
             Member(screen, "ctxtCommodityitem").Text = "GOLD"
             Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Details already Exist"))
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "leExchange").EditValue = "MCX"
+            Member(screen, "ctxtCommodityitem").Text = "silver"
+            Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             CloseAll(menu)
 
-            ' Opened again, the screen shows the saved item, which its Delete removes.
+            ' Opened again, the screen shows a saved item; Browse finds the other, which its Delete removes.
             screen = Open(menu, "mnuCommoditymaster", Nothing)
-            Assert.Equal("GOLD", Member(screen, "ctxtCommodityitem").Text)
+            Dim exported = Toolbar(screen, "brMainMenu", "Excel", "Yes")
+            Assert.True(exported.Contains("GOLD") AndAlso exported.Contains("SILVER"), String.Join(" | ", exported))
+            Dim other = If(CStr(Member(screen, "ctxtCommodityitem").Text) = "GOLD", "SILVER", "GOLD")
+            Dim browsed = Toolbar(screen, "brMainMenu", "Browse", other)
+            Assert.True(other = Member(screen, "ctxtCommodityitem").Text, String.Join(" | ", browsed))
             Dim deleted = Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
-            Assert.True(0L = CLng(Scalar("select count(*) from tblcommodityitem")), String.Join(" | ", deleted))
+            Assert.True(0L = CLng(Scalar("select count(*) from tblcommodityitem where ccommodityitem = '" & other & "'")) AndAlso 1L = CLng(Scalar("select count(*) from tblcommodityitem")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
     End Sub
 
     <Fact>
-    Public Sub RiskProfileMasterAddsEditsAndDeletesAProfile()
+    Public Sub RiskProfileMasterAddsEditsBrowsesAndDeletesProfiles()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLDRiskProfileMaster", Nothing)
@@ -170,15 +200,26 @@ Public Class LdOtherMastersTests
             Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.Equal(20D, CDec(Scalar("select nbhaircutlevel1 from tblriskprofile where nriskprofilecode = 7")))
 
+            ' A second profile; Browse finds the first again.
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "ccboFirmnumber").EditValue = "1"
+            Member(screen, "ctxtRiskCode").Text = "8"
+            Member(screen, "ctxtBFLevelI").Text = "30"
+            Member(screen, "ctxtAFLevelI").Text = "35"
+            saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True("8" = Member(screen, "ctxtRiskCode").Text, String.Join(" | ", saved))
+            Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "7")
+            Assert.True("7" = Member(screen, "ctxtRiskCode").Text, String.Join(" | ", browsed))
+
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
-            Assert.Equal(0L, CLng(Scalar("select count(*) from tblriskprofile")))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from tblriskprofile where nriskprofilecode = 7")))
         Finally
             CloseAll(menu)
         End Try
     End Sub
 
     <Fact>
-    Public Sub CustodianMasterAddsEditsAndDeletesAParticipant()
+    Public Sub CustodianMasterAddsEditsBrowsesExportsAndDeletesParticipants()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLDcustodianmast", Nothing)
@@ -199,15 +240,30 @@ Public Class LdOtherMastersTests
             saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True("XYZ CUSTODIAL" = CStr(Scalar("select max(ccustodianname) from tblcustodian where ccustodian = 'P100'")), String.Join(" | ", saved))
 
+            ' A second participant; Browse finds the first again.
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "ccboFirmnumber").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "NSE"
+            Member(screen, "ctxtparticipantcode").Text = "P200"
+            Member(screen, "ctxtterminalcode").Text = "T001"
+            Member(screen, "ctxtcustodiancode").Text = "C8"
+            Member(screen, "ctxtcustinstitution").Text = "DEF CUSTODIAL"
+            saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True("P200" = Member(screen, "ctxtparticipantcode").Text, String.Join(" | ", saved))
+            Dim exported = Toolbar(screen, "brMainMenu", "Excel")
+            Assert.True(exported.Contains("P100") AndAlso exported.Contains("P200"), String.Join(" | ", exported))
+            Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "P100")
+            Assert.True("P100" = Member(screen, "ctxtparticipantcode").Text, String.Join(" | ", browsed))
+
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
-            Assert.Equal(0L, CLng(Scalar("select count(*) from tblcustodian")))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from tblcustodian where ccustodian = 'P100'")))
         Finally
             CloseAll(menu)
         End Try
     End Sub
 
     <Fact>
-    Public Sub PrefixMasterAddsEditsAndDeletesASettlementsPrefixes()
+    Public Sub PrefixMasterAddsEditsBrowsesAndDeletesASettlementsPrefixes()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuldPrefixNumbermast", Nothing)
@@ -228,15 +284,29 @@ Public Class LdOtherMastersTests
             saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True("BX" = CStr(Scalar("select max(billprefix) from ldbo.billprefix where vallan = '2026001'")), String.Join(" | ", saved))
 
+            ' The settlement's prefixes on a second exchange; Browse finds the first again.
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "ccboFirmnumber").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "BSE"
+            Member(screen, "leBookType").EditValue = "N"
+            Member(screen, "ctxtSettlement").Text = "2026001"
+            Member(screen, "ctxtBillPrefix").Text = "BB"
+            Member(screen, "ctxtDeliveryNote").Text = "DB"
+            Member(screen, "ctxtContractPrefix").Text = "CB"
+            saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True(2L = CLng(Scalar("select count(*) from ldbo.billprefix")) AndAlso "BB" = Member(screen, "ctxtBillPrefix").Text, String.Join(" | ", saved))
+            Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "BX")
+            Assert.True("BX" = Member(screen, "ctxtBillPrefix").Text, String.Join(" | ", browsed))
+
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
-            Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.billprefix")))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.billprefix where exchange = 'NSE'")))
         Finally
             CloseAll(menu)
         End Try
     End Sub
 
     <Fact>
-    Public Sub CategoryMasterAddsEditsAndDeletesACategoryForAFirm()
+    Public Sub CategoryMasterAddsEditsBrowsesAndDeletesCategoriesForAFirm()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLdCategoryMaster", Nothing)
@@ -256,15 +326,27 @@ Public Class LdOtherMastersTests
             saved = Toolbar(bar, "Save", "Yes", "OK")
             Assert.True("Category uno" = CStr(Scalar("select max(ccategorydescription) from tblcategorymaster where ccategorycode = 'C1'")), String.Join(" | ", saved))
 
+            ' A second category; Browse finds the first again.
+            Toolbar(bar, "Add")
+            Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Member(screen, "ctxtCategoryCode").Text = "C2"
+            Member(screen, "ctxtSubCategoryCode").Text = "S2"
+            Member(screen, "ctxtSchemeCode").Text = "SC2"
+            Member(screen, "ctxtDescp").Text = "Category two"
+            Toolbar(bar, "Save", "Yes", "OK")
+            Assert.Equal("C2", Member(screen, "ctxtCategoryCode").Text)
+            Dim browsed = Toolbar(bar, "Browse", "C1")
+            Assert.True("C1" = Member(screen, "ctxtCategoryCode").Text, String.Join(" | ", browsed))
+
             Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
-            Assert.True(0L = CLng(Scalar("select count(*) from tblcategorymaster where ccategorycode = 'C1'")), String.Join(" | ", deleted))
+            Assert.True(0L = CLng(Scalar("select count(*) from tblcategorymaster where ccategorycode = 'C1'")) AndAlso 1L = CLng(Scalar("select count(*) from tblcategorymaster")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
     End Sub
 
     <Fact>
-    Public Sub ChequeBookMasterAddsEditsAndDeletesABanksBook()
+    Public Sub ChequeBookMasterAddsEditsBrowsesAndDeletesABanksBooks()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLdChequeBookMaster", Nothing)
@@ -283,15 +365,27 @@ Public Class LdOtherMastersTests
             saved = Toolbar(bar, "Save", "Yes", "OK")
             Assert.True(100060 = CDec(Scalar("select max(nendchequeno) from tblchqbook where cbankcode = 'HDFC01'")), String.Join(" | ", saved))
 
+            ' The bank's second book; Browse finds the first again.
+            Toolbar(bar, "Add")
+            Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Member(screen, "ctxtBankCode").Text = "HDFC01"
+            Member(screen, "ntxtBookNo").Text = "2"
+            Member(screen, "ntxtStartCheque").Text = "200001"
+            Member(screen, "ntxtEndCheque").Text = "200050"
+            saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True(2L = CLng(Scalar("select count(*) from tblchqbook")), String.Join(" | ", saved))
+            Dim browsed = Toolbar(bar, "Browse", "100001")
+            Assert.True("1" = Member(screen, "ntxtBookNo").Text, String.Join(" | ", browsed))
+
             Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
-            Assert.True(0L = CLng(Scalar("select count(*) from tblchqbook where cbankcode = 'HDFC01'")), String.Join(" | ", deleted))
+            Assert.True(0L = CLng(Scalar("select count(*) from tblchqbook where nbooknumber = 1")) AndAlso 1L = CLng(Scalar("select count(*) from tblchqbook")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
     End Sub
 
     <Fact>
-    Public Sub AmlProfileMasterAddsAProfileForAFirmAndDeletesIt()
+    Public Sub AmlProfileMasterAddsBrowsesAndDeletesAFirmsProfile()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuAMLMasterProfile", Nothing)
@@ -309,6 +403,11 @@ Public Class LdOtherMastersTests
             Dim saved = Toolbar(screen, "LDBarManager", "Save", "Yes", "OK")
             Assert.True(1000 = CDec(Scalar("select coalesce(max(ndailyjobbingturnover), 0) from tblamlmaster where namlprofilecode = 5 and cfirmnumber = '1'")), String.Join(" | ", saved))
             Assert.Equal("5", Member(screen, "cTxtAMCProfileCode").Text)
+            ' Browse finds the seeded profile, then the new one again.
+            Dim browsed = Toolbar(screen, "LDBarManager", "Browse", "1")
+            Assert.True("1" = Member(screen, "cTxtAMCProfileCode").Text, String.Join(" | ", browsed))
+            browsed = Toolbar(screen, "LDBarManager", "Browse", "5")
+            Assert.True("5" = Member(screen, "cTxtAMCProfileCode").Text, String.Join(" | ", browsed))
 
             saved = Toolbar(screen, "LDBarManager", "Delete", "Yes", "OK")
             Assert.True(0L = CLng(Scalar("select count(*) from tblamlmaster where namlprofilecode = 5")), String.Join(" | ", saved))
