@@ -29,7 +29,7 @@ INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfamilyco
 
 -- The common report (frmRptAll's Refresh, clsReport.ComRpt1): transmitted, verified and not verified clients with
 -- their account type, PAN, documents, branch and bank details.
-ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS naccounttype numeric,
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS naccounttype integer,
     ADD COLUMN IF NOT EXISTS cclientstatus varchar(1), ADD COLUMN IF NOT EXISTS dtransmitdate date,
     ADD COLUMN IF NOT EXISTS dfirsttransmitdate date, ADD COLUMN IF NOT EXISTS ctransmittedby varchar(4000),
     ADD COLUMN IF NOT EXISTS dverifydate date, ADD COLUMN IF NOT EXISTS cmaker varchar(4000),
@@ -128,3 +128,79 @@ CREATE TABLE IF NOT EXISTS ldbo.cldeliv (LIKE ldbo.clbadla);
 CREATE TABLE IF NOT EXISTS ldbo.clientextracharge (LIKE ldbo.clbadla);
 CREATE TABLE IF NOT EXISTS ldbo.cljobb (LIKE ldbo.clbadla);
 CREATE TABLE IF NOT EXISTS zensatro.clientturn (LIKE ldbo.clbadla);
+
+-- PCR Reports (frmPCRReports from mnuPCRReports): the client update requests (PCR) with their request type and the
+-- audit of each status change (A punched, S scan verified, D dispatched, U received, V verified, R rejected,
+-- E physical document rejected, T updated, X discarded), the user's name from the master data's employee list
+-- (tblemployee@cmmdmlink: LDMDM's view of zensatro's).
+CREATE TABLE IF NOT EXISTS zensatro.tblclupdate (ntrannumber numeric, ncommonclientnumber numeric,
+    cpcrrequestno varchar(4000), cformnumber varchar(4000), cclientcode varchar(4000), cfirmnumber varchar(4000),
+    cbranchcode varchar(4000), cstatusflag varchar(1), ccallconfirm varchar(1), csubcontactdetails varchar(4000),
+    cconsignmentnumber varchar(4000), ccouriername varchar(4000), cdelinkremark varchar(4000),
+    cbankflag varchar(1), cdpflag varchar(1), caddressflag varchar(1), ccontactflag varchar(1), cpoaflag varchar(1),
+    cthirdpartyflag varchar(1), ctradeacclosureflag varchar(1), cdematacclosureflag varchar(1),
+    csegmentflag varchar(1), cdormantflag varchar(1), cexposureschemeflag varchar(1), csmsflag varchar(1),
+    cnominationflag varchar(1), csignatureflag varchar(1), cpanflag varchar(1), cecontractflag varchar(1),
+    cnamechangeflag varchar(1), conlinedietflag varchar(1), cidproofflag varchar(1), cdpnominationflag varchar(1),
+    cauthorisationchangeflag varchar(1));
+CREATE TABLE IF NOT EXISTS zensatro.tblclupdaterequest (ntrannumber numeric, ncommonclientnumber numeric,
+    nreqtype numeric, ccallconfirm varchar(1), creceivedstatus varchar(1), cremark4 varchar(4000),
+    cfinalremark varchar(4000), cdiscardremark varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblclrequestdesc (nrequestno numeric, crequestdesc varchar(4000),
+    cconfirm varchar(1));
+CREATE TABLE IF NOT EXISTS zensatro.tblcladdressupdated (ntrannumber numeric, ncommonclientnumber numeric,
+    cmobilenumber varchar(4000), cemailaddress varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblclupdateaudit (ntrannumber numeric, ncommonclientnumber numeric,
+    cpcrrequestno varchar(4000), cformnumber varchar(4000), cldcode varchar(4000), cclientboid varchar(4000),
+    oldcstatusflag varchar(1), newcstatusflag varchar(1), cusername varchar(4000), newcusername varchar(4000),
+    dmoddate timestamp, cmachineip varchar(4000), oldcbranchcode varchar(4000), oldccallconfirm varchar(1),
+    oldcsubcontactdetails varchar(4000), oldcconsignmentnumber varchar(4000), oldccouriername varchar(4000),
+    oldcdelinkremark varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblclupdaterequestaudit (ntrannumber numeric, ncommonclientnumber numeric,
+    nreqtype numeric, oldcstatusflag varchar(1), newcstatusflag varchar(1), coldreceivedstatus varchar(1),
+    cnewreceivedstatus varchar(1), cusername varchar(4000), dmoddate timestamp, newcrejectionreason varchar(4000),
+    cnewcrejectremark varchar(4000), oldccallconfirm varchar(1), oldcdiscardremark varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblemployee (empcode varchar(4000), empname varchar(4000));
+-- Oracle's DECODE with eight search/result pairs and a default (the audit trail's status names), beyond orafce's
+-- three and db/120's four; as in Oracle, a NULL matches a NULL (or '') search.
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text,
+                                s4 anyelement, r4 text, s5 anyelement, r5 text, s6 anyelement, r6 text,
+                                s7 anyelement, r7 text, s8 anyelement, r8 text, otherwise text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
+              WHEN expr IS NOT DISTINCT FROM s2 OR (expr IS NULL AND s2::text = '') THEN r2
+              WHEN expr IS NOT DISTINCT FROM s3 OR (expr IS NULL AND s3::text = '') THEN r3
+              WHEN expr IS NOT DISTINCT FROM s4 OR (expr IS NULL AND s4::text = '') THEN r4
+              WHEN expr IS NOT DISTINCT FROM s5 OR (expr IS NULL AND s5::text = '') THEN r5
+              WHEN expr IS NOT DISTINCT FROM s6 OR (expr IS NULL AND s6::text = '') THEN r6
+              WHEN expr IS NOT DISTINCT FROM s7 OR (expr IS NULL AND s7::text = '') THEN r7
+              WHEN expr IS NOT DISTINCT FROM s8 OR (expr IS NULL AND s8::text = '') THEN r8
+              ELSE otherwise END
+$$;
+-- Oracle's TO_CHAR of character data gives it as it is (the MIS report's CDSL BO id).
+CREATE FUNCTION zensatro.to_char(value varchar) RETURNS text LANGUAGE sql IMMUTABLE AS $$ SELECT value::text $$;
+ALTER TABLE zensatro.tblcldetails ADD COLUMN IF NOT EXISTS cemailaddress varchar(4000);
+ALTER TABLE zensatro.tblcdslcldetails ADD COLUMN IF NOT EXISTS ndpid numeric;
+ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS cdpid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientboid varchar(4000);
+ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cowncode varchar(4000);
+
+INSERT INTO zensatro.tblemployee (empcode, empname) VALUES ('CCMADMIN', 'CCM ADMINISTRATOR');
+INSERT INTO zensatro.tblnsdlcldetails (ncommonclientnumber, cdpid, cclientboid) VALUES (1, 'IN300001', '10000001');
+UPDATE zensatro.tblcldetails SET cemailaddress = 'asha.rao@example.com' WHERE ncommonclientnumber = 1;
+INSERT INTO zensatro.tblclrequestdesc (nrequestno, crequestdesc, cconfirm) VALUES
+(1, 'Bank Request', 'N'),
+(2, 'Address Request', 'Y');
+INSERT INTO zensatro.tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode,
+    cfirmnumber, cbranchcode, cstatusflag, ccallconfirm, cbankflag, caddressflag) VALUES
+(101, 1, 'PCR0001', 'FRM0001', 'C0001', 'F01', 'BR02', 'V', NULL, 'Y', 'N'),
+(102, 2, 'PCR0002', 'FRM0002', 'C0002', 'F01', 'BR01', 'A', 'C', 'N', 'Y');
+INSERT INTO zensatro.tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, ccallconfirm, creceivedstatus)
+VALUES (101, 1, 1, NULL, 'N'), (102, 2, 2, 'C', 'N');
+INSERT INTO zensatro.tblclupdateaudit (ntrannumber, ncommonclientnumber, cpcrrequestno, oldcstatusflag,
+    newcstatusflag, cusername, dmoddate, cmachineip) VALUES
+(101, 1, 'PCR0001', ' ', 'A', 'CCMADMIN', current_date - 3 + time '10:00', '127.0.0.1'),
+(101, 1, 'PCR0001', 'A', 'S', 'CCMADMIN', current_date - 2 + time '10:00', '127.0.0.1'),
+(101, 1, 'PCR0001', 'S', 'D', 'CCMADMIN', current_date - 2 + time '15:00', '127.0.0.1'),
+(101, 1, 'PCR0001', 'D', 'V', 'CCMADMIN', current_date - 1 + time '11:00', '127.0.0.1'),
+(102, 2, 'PCR0002', ' ', 'A', 'CCMADMIN', current_date + time '09:30', '127.0.0.1');

@@ -9,15 +9,6 @@ Imports Oracle.ManagedDataAccess.Client
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuPCRReports_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPCRReports.ItemClick
-        MainformDisplay()
-
-        frmPCRReports.MdiParent = Me
-        frmPCRReports.Show()
-        ' Disabling the item stops a second click from opening the form again while it is shown.
-        mnuPCRReports.Enabled = False
-    End Sub
-
     Private Sub mnurptPCRRejectLet_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptPCRRejectLet.ItemClick
         frmComRptLet.MdiParent = Me
         frmComRptLet.pnMenuIndex = 23

@@ -349,4 +349,13 @@ Partial Public Class frmMenu
         mnuProductschememaster.Enabled = False
     End Sub
 
+    Private Sub mnuPCRReports_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPCRReports.ItemClick
+        MainformDisplay()
+
+        frmPCRReports.MdiParent = Me
+        frmPCRReports.Show()
+        ' Disabling the item stops a second click from opening the form again while it is shown.
+        mnuPCRReports.Enabled = False
+    End Sub
+
 End Class

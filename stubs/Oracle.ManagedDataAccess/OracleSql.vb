@@ -1,6 +1,6 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
-' project's SQL needs: ":name" binds, "(+)" outer joins, '' as a DECODE default or a selected column is NULL, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
+' project's SQL needs: ":name" binds, "(+)" outer joins, a subquery in FROM without a name, '' as a DECODE default or a selected column is NULL, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
 ' (every link points at this database: table@link names the table in the schema of the link's user, user_db_links) and the names of packaged procedures. String
 ' literals, quoted names and comments are left as they are.
 Imports System.Text
@@ -39,6 +39,9 @@ Namespace Oracle.ManagedDataAccess.Client
         Private ReadOnly AndWord As New Regex("\bAND\b", RegexOptions.IgnoreCase)
         Private ReadOnly BetweenWord As New Regex("\bBETWEEN\b", RegexOptions.IgnoreCase)
         Private ReadOnly Comma As New Regex(",")
+        ''' <summary>A subquery right after FROM or JOIN, and what may follow one that has no name.</summary>
+        Private ReadOnly SubqueryStart As New Regex("\b(FROM|JOIN)\s*\(\s*SELECT\b", RegexOptions.IgnoreCase)
+        Private ReadOnly AfterUnnamed As New Regex("^\s*($|[),;]|(WHERE|GROUP|ORDER|HAVING|UNION|INTERSECT|MINUS|EXCEPT|CONNECT|START|JOIN|LEFT|RIGHT|INNER|CROSS|FULL|ON|FOR)\b)", RegexOptions.IgnoreCase)
         ''' <summary>A literal given as DECODE's default (its last argument) or selected as a column ('' AS name): an
         ''' empty one is NULL, as Oracle takes ''.</summary>
         Private ReadOnly EmptyValues As Regex() = {
@@ -91,6 +94,7 @@ Namespace Oracle.ManagedDataAccess.Client
             Next
             code = LinkedName.Replace(code, Function(m) If(Links IsNot Nothing AndAlso Links.ContainsKey(m.Groups(2).Value), Links(m.Groups(2).Value) & "." & m.Groups(1).Value, m.Value))
             code = OuterJoins(code)
+            code = NameSubqueries(code)
             For Each rw In Rewrites
                 code = rw.Pattern.Replace(code, rw.Replacement)
             Next
@@ -187,6 +191,30 @@ Namespace Oracle.ManagedDataAccess.Client
             End While
             Return query.Substring(0, from.Index + from.Length) & " " & joined.ToString() & " " & where.Value & " " &
                 If(rest.Count = 0, "1 = 1", String.Join(" AND ", rest)) & " " & query.Substring(whereEndsAt)
+        End Function
+
+        ''' <summary>
+        ''' A subquery in FROM (or after JOIN) that Oracle takes without a name gets one, as PostgreSQL wants:
+        ''' "FROM (SELECT ...) WHERE" becomes "FROM (SELECT ...) subquery1 WHERE".
+        ''' </summary>
+        Private Function NameSubqueries(code As String) As String
+            Dim n As Integer = 0
+            Dim m = SubqueryStart.Match(code)
+            While m.Success
+                Dim open = code.IndexOf("("c, m.Index)
+                Dim depth As Integer = 0, j As Integer = open
+                Do
+                    If code(j) = "("c Then depth += 1
+                    If code(j) = ")"c Then depth -= 1
+                    j += 1
+                Loop While depth > 0 AndAlso j < code.Length
+                If depth = 0 AndAlso AfterUnnamed.IsMatch(code.Substring(j)) Then
+                    n += 1
+                    code = code.Substring(0, j) & " subquery" & n & code.Substring(j)
+                End If
+                m = SubqueryStart.Match(code, open + 1)
+            End While
+            Return code
         End Function
 
         ''' <summary>The name a FROM item is known by: its alias, else its table name without the owner and link.</summary>

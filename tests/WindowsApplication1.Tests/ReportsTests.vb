@@ -39,8 +39,8 @@ Public Class ReportsTests
     End Function
 
     ''' <summary>Clicks the screen's toolbar button with this name (LDToolBar's buttons on its BarManager).</summary>
-    Private Shared Sub Toolbar(screen As Form, name As String)
-        Dim manager = CType(Member(screen, "brMainMenu"), DevExpress.XtraBars.BarManager)
+    Private Shared Sub Toolbar(screen As Form, name As String, Optional barManager As String = "brMainMenu")
+        Dim manager = CType(Member(screen, barManager), DevExpress.XtraBars.BarManager)
         manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
     End Sub
 
@@ -186,6 +186,7 @@ Public Class ReportsTests
     <InlineData("mnuAuditDetails", GetType(WindowsApplication1.frmauditqueryclient))>
     <InlineData("RptClientMasterAudittrail", GetType(WindowsApplication1.frmAuditLDReports))>
     <InlineData("mnuldclbrokreport", GetType(WindowsApplication1.frmAuditLDReports))>
+    <InlineData("mnuPCRReports", GetType(WindowsApplication1.frmPCRReports))>
     Public Sub ReportScreenOpensForItsMenuItem(item As String, screen As Type)
         Using menu = LoggedInMenu()
             Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
@@ -225,6 +226,33 @@ Public Class ReportsTests
             ' Print previews the rows through RptCyteVoAudit; Excel (not customized) shows them in the spreadsheet window.
             Assert.Contains(ShownRows(Sub() Run(screen, "cmdPrint_Click", screen, EventArgs.Empty)), Function(l) l.Contains("C0001") AndAlso l.Contains("CB01"))
             Assert.Contains(ShownRows(Sub() Run(screen, "cmdExcel_Click", screen, EventArgs.Empty)), Function(l) l.Contains("C0001") AndAlso l.Contains("EQUITY"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PcrReportsListARequestsAuditTrailAndTheRequestsAndExportThem()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmPCRReports)(menu, "mnuPCRReports")
+            Dim audit = CType(Member(screen, "grvwAuditTrail"), DevExpress.XtraGrid.Views.Grid.GridView)
+            ' The Audit Trail tab's Refresh without a PCR number stops at the screen's message.
+            Assert.Equal({"PCR Reports"}, LoginTests.Answering(Sub() Toolbar(screen, "Refresh", "BarManagerRptAll")))
+            Assert.Equal(0, audit.RowCount)
+            ' With one, it lists the request's status changes with the user's employee name.
+            CType(Member(screen, "ctxtPCRNo"), DevExpress.XtraEditors.TextEdit).Text = "PCR0001"
+            Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Refresh", "BarManagerRptAll")))
+            Assert.Equal(4, audit.RowCount)
+            Assert.Equal({"Punched", "Scan Verified", "Dispatch", "Verified"}, Enumerable.Range(0, 4).Select(Function(i) CStr(audit.GetRowCellValue(i, "Status"))))
+            Assert.Equal("CCM ADMINISTRATOR", audit.GetRowCellValue(0, "EmpName"))
+            ' The MIS Report tab lists every request with its stages over the entire date range.
+            Dim tabs = CType(Member(screen, "tabmain"), DevExpress.XtraTab.XtraTabControl)
+            tabs.SelectedTabPage = CType(Member(screen, "tbpagMISReports"), DevExpress.XtraTab.XtraTabPage)
+            Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Refresh", "BarManagerRptAll")))
+            Dim mis = CType(Member(screen, "grvwMIS"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal({"PCR0001", "PCR0002"}, Enumerable.Range(0, mis.RowCount).Select(Function(i) CStr(mis.GetRowCellValue(i, "PCRNo"))))
+            Assert.Equal("Bank Request", mis.GetRowCellValue(0, "RequestType"))
+            Assert.Equal("Call Confirm", mis.GetRowCellValue(1, "CallStatus"))
+            ' Export shows the rows in the spreadsheet window.
+            Assert.Contains(ShownRows(Sub() Toolbar(screen, "Export", "BarManagerRptAll")), Function(l) l.Contains("PCR0002") AndAlso l.Contains("VIKRAM DESAI"))
         End Using
     End Sub
 End Class
