@@ -35,7 +35,7 @@ CREATE TABLE zensatro.ccm_aracc (
     itemdescr varchar(4000), itempackking varchar(4000), fr_cost varchar(4000), distributioncostid varchar(4000),
     sccode varchar(4000), oldrate varchar(4000), sale_bk_quant varchar(4000), sale_norm_quant varchar(4000),
     sale_value varchar(4000), rebateamount varchar(4000), margin varchar(4000), oldcostprice varchar(4000),
-    "LEVEL" varchar(4000), approveddate varchar(4000), approvedstaff varchar(4000), resultcustaccode varchar(4000),
+    "level" varchar(4000), approveddate varchar(4000), approvedstaff varchar(4000), resultcustaccode varchar(4000),
     resulttobranchcode varchar(4000), resultitemid varchar(4000), itemcode_tkms varchar(4000),
     reroutebrand varchar(4000), cip varchar(4000), vendprice varchar(4000), freeitem varchar(4000),
     suggestnewvendprice varchar(4000), reason varchar(4000), promoprice varchar(4000),

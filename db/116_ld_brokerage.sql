@@ -235,3 +235,62 @@ BEGIN
   END LOOP;
   oresult := '99~' || CASE icuseraction WHEN 'D' THEN 'Record Deleted Successfully' WHEN 'U' THEN 'Record Updated Successfully' ELSE 'Record Saved Successfully' END;
 END $$;
+
+-- Brokerage Scheme Master (frmBrokschemeMaster): the scheme per firm and its jobbing, delivery, turnover and
+-- extra-charge codes per exchange, book type and product, each valid up to a date; the screen keeps the detail rows
+-- by their ROWID (rowidtochar). Its grids offer a row for each book group of the firm's exchanges (ldbo.exchgroup)
+-- and product, all products where the firm's setup keeps brokerage per product.
+CREATE TABLE IF NOT EXISTS zensatro.tblbrokscheme (
+    cschemecode varchar(20), cfirmnumber varchar(10), cschemedesc varchar(100), nacopcharges numeric, cmarginmoney varchar(20),
+    dstartdate date, denddate date, csebi10000retain varchar(1), nmarginmoneymin numeric, nmarginmoneymax numeric,
+    cresbrokslabbounce varchar(1), crevertcschemecode varchar(20), ccheckschemewithdp varchar(1), cusername varchar(30)
+);
+CREATE TABLE IF NOT EXISTS zensatro.tblbrokschemejob (cschemecode varchar(20), cfirmnumber varchar(10), cexchcode varchar(10),
+    cbooktype varchar(50), cjobbingbrokcode varchar(20), dvalidupto date, cgroupcode varchar(10), nprouctcode numeric, rowid serial);
+CREATE TABLE IF NOT EXISTS zensatro.tblbrokschemedel (cschemecode varchar(20), cfirmnumber varchar(10), cexchcode varchar(10),
+    cbooktype varchar(50), cdeliverybrokcode varchar(20), dvalidupto date, cgroupcode varchar(10), nprouctcode numeric, rowid serial);
+CREATE TABLE IF NOT EXISTS zensatro.tblbrokschemeturn (cschemecode varchar(20), cfirmnumber varchar(10), cexchcode varchar(10),
+    cbooktype varchar(50), cturnoverbrokcode varchar(20), dvalidupto date, cgroupcode varchar(10), nprouctcode numeric, rowid serial);
+CREATE TABLE IF NOT EXISTS zensatro.tblbrokschemeextra (cschemecode varchar(20), cfirmnumber varchar(10), cexchcode varchar(10),
+    cbooktype varchar(50), cextrachargescode varchar(20), dvalidupto date, cgroupcode varchar(10), nprouctcode numeric, rowid serial);
+CREATE TABLE IF NOT EXISTS ldbo.tblsetupparameters (cfirmnumber varchar(10), cproductseperatebrokerage varchar(1));
+INSERT INTO ldbo.tblsetupparameters VALUES ('1', 'Y');
+-- Oracle's ROWIDTOCHAR of the rowid column these tables keep.
+CREATE OR REPLACE FUNCTION zensatro.rowidtochar(r anyelement) RETURNS varchar LANGUAGE sql IMMUTABLE AS $$ SELECT r::varchar $$;
+
+-- sp_brokschememaster: adds (I), changes (U) or deletes (D) a firm's scheme. Its four files, sent by FTP into the
+-- import folder (icfiledir), hold a row per grid line (exchange|book type|code|valid upto dd/mm/yyyy|product
+-- description|group code|product code|firm|rowid) and end with "||||"; a line whose code is blank or NIL sets none.
+CREATE PROCEDURE zensatro.sp_brokschememaster(OUT oresult varchar, icuact varchar, icschemecode varchar, icschemedesc varchar,
+    icfirmnumber varchar, icfilejobbing varchar, icfiledelivery varchar, icfileturnover varchar, icfileextra varchar,
+    icfiledir varchar, inacopcharges numeric, icmarginmoney varchar, icstartdate varchar, icenddate varchar,
+    icsebi10000retain varchar, inmarginmoneymin numeric, inmarginmoneymax numeric, icusername varchar,
+    icresbrokslabbounce varchar DEFAULT 'N', icrevertcschemecode varchar DEFAULT NULL, iccheckschemewithdp varchar DEFAULT 'N')
+LANGUAGE plpgsql AS $$
+DECLARE d record; f text[];
+BEGIN
+  IF icuact = 'I' AND EXISTS (SELECT 1 FROM zensatro.tblbrokscheme WHERE cschemecode = icschemecode AND cfirmnumber = icfirmnumber) THEN
+    oresult := '01Scheme Code ' || icschemecode || ' already exists';
+    RETURN;
+  END IF;
+  DELETE FROM zensatro.tblbrokscheme WHERE cschemecode = icschemecode AND cfirmnumber = icfirmnumber;
+  FOR d IN SELECT * FROM (VALUES ('tblbrokschemejob', 'cjobbingbrokcode', icfilejobbing), ('tblbrokschemedel', 'cdeliverybrokcode', icfiledelivery),
+                                 ('tblbrokschemeturn', 'cturnoverbrokcode', icfileturnover), ('tblbrokschemeextra', 'cextrachargescode', icfileextra)) AS t(tbl, col, file) LOOP
+    EXECUTE format('DELETE FROM zensatro.%I WHERE cschemecode = $1 AND cfirmnumber = $2', d.tbl) USING icschemecode, icfirmnumber;
+    CONTINUE WHEN icuact = 'D';
+    FOR f IN SELECT string_to_array(array_to_string(l, ','), '|') FROM zensatro.read_import_file(icfiledir, d.file) AS l LOOP
+      CONTINUE WHEN btrim(coalesce(f[1], '')) = '' OR upper(btrim(coalesce(f[3], ''))) IN ('', 'NIL');
+      EXECUTE format('INSERT INTO zensatro.%I (cschemecode, cfirmnumber, cexchcode, cbooktype, %I, dvalidupto, cgroupcode, nprouctcode)
+                      VALUES ($1, $2, $3, $4, $5, to_date(split_part($6, '' '', 1), ''DD/MM/YYYY''), $7, $8)', d.tbl, d.col)
+        USING icschemecode, icfirmnumber, btrim(f[1]), btrim(f[2]), btrim(f[3]), btrim(f[4]), btrim(f[6]), nullif(btrim(f[7]), '')::numeric;
+    END LOOP;
+  END LOOP;
+  IF icuact = 'D' THEN
+    oresult := '99Record Deleted Successfully';
+    RETURN;
+  END IF;
+  INSERT INTO zensatro.tblbrokscheme VALUES (icschemecode, icfirmnumber, icschemedesc, inacopcharges, nullif(icmarginmoney, ''),
+    to_date(nullif(icstartdate, ''), 'DD/MM/YYYY'), to_date(nullif(icenddate, ''), 'DD/MM/YYYY'), icsebi10000retain, inmarginmoneymin,
+    inmarginmoneymax, icresbrokslabbounce, nullif(icrevertcschemecode, ''), iccheckschemewithdp, icusername);
+  oresult := '99' || CASE WHEN icuact = 'U' THEN 'Record Updated Successfully' ELSE 'Record Saved Successfully' END;
+END $$;

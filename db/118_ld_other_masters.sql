@@ -95,8 +95,8 @@ END $$;
 CREATE SCHEMA IF NOT EXISTS ldbo;
 GRANT USAGE ON SCHEMA ldbo TO dba;
 ALTER DEFAULT PRIVILEGES IN SCHEMA ldbo GRANT ALL ON TABLES TO dba;
-CREATE TABLE IF NOT EXISTS ldbo.exchgroup (groupcode varchar(10), booktype varchar(50));
-INSERT INTO ldbo.exchgroup VALUES ('N', 'NORMAL'), ('T', 'TRADE FOR TRADE');
+CREATE TABLE IF NOT EXISTS ldbo.exchgroup (groupcode varchar(10), booktype varchar(50), code varchar(10), firmnumber varchar(10));
+INSERT INTO ldbo.exchgroup VALUES ('N', 'NORMAL', 'NSE', '1'), ('T', 'TRADE FOR TRADE', 'NSE', '1');
 CREATE TABLE IF NOT EXISTS ldbo.billprefix (
     firmnumber varchar(10), exchange varchar(10), groupcode varchar(10), groupname varchar(50), vallan varchar(20),
     billprefix varchar(20), deliprefix varchar(20), contprefix varchar(20), nfinancialyear numeric

@@ -1,8 +1,8 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
-' project's SQL needs: ":name" binds, "(+)" outer joins, '' as a DECODE default or a selected column is NULL, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
+' project's SQL needs: ":name" binds, a quoted name in capitals (the unquoted name), "(+)" outer joins, '' as a DECODE default or a selected column is NULL, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
 ' (every link points at this database: table@link names the table in the schema of the link's user, user_db_links) and the names of packaged procedures. String
-' literals, quoted names and comments are left as they are.
+' literals, other quoted names and comments are left as they are.
 Imports System.Text
 Imports System.Text.RegularExpressions
 
@@ -230,7 +230,7 @@ Namespace Oracle.ManagedDataAccess.Client
             Return parts
         End Function
 
-        ''' <summary>Replaces string literals, quoted names and comments by numbered marks.</summary>
+        ''' <summary>Replaces string literals, quoted names (one in capitals in small letters) and comments by numbered marks.</summary>
         Private Function Mask(sql As String, literals As List(Of String)) As String
             Dim sb As New StringBuilder()
             Dim i As Integer = 0
@@ -262,7 +262,10 @@ Namespace Oracle.ManagedDataAccess.Client
                 Else
                     endAt = Math.Min(endAt, sql.Length - 1)
                     sb.Append(ChrW(1)).Append(literals.Count).Append(ChrW(2))
-                    literals.Add(sql.Substring(i, endAt - i + 1))
+                    Dim text = sql.Substring(i, endAt - i + 1)
+                    ' A quoted name in capitals is to Oracle the unquoted name, which it folds to capitals and PostgreSQL to small letters.
+                    If c = """"c AndAlso text = text.ToUpperInvariant() Then text = text.ToLowerInvariant()
+                    literals.Add(text)
                     i = endAt + 1
                 End If
             End While

@@ -256,4 +256,60 @@ Public Class LdBrokerageTests
             menu.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub BrokerageSchemeIsAddedFoundModifiedAndDeleted()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            LogIn()
+            Dim menu As New WindowsApplication1.frmMenu()
+            Dim screen As Form = Nothing
+            LoginTests.Answering(Sub()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuBrokSchemeMaster")
+                                 End Sub)
+            Dim manager = Field(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
+            Dim desc = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtSchemeDesc")
+            Dim acop = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtACOPcharges")
+            Dim jobbing = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldjobbingbrokerage")
+            Try
+                Click(manager, "Add")
+                Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtSchemeCode").Text = "SCH1"
+                desc.Text = "RETAIL SCHEME"
+                Dim firm = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirm")
+                firm.Focus()
+                firm.EditValue = "1"
+                ' Leaving the firm fills the grids: a row for each book group of its exchange and product.
+                AnsweringYes(Sub()
+                                 acop.Focus()
+                                 Application.DoEvents()
+                             End Sub)
+                Assert.Equal(2, jobbing.RowCount)
+                jobbing.SetRowCellValue(0, "CJOBBINGBROKCODE", "JOB01")
+                Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwlddeliverybrokerage").SetRowCellValue(0, "CDELIVERYBROKCODE", "DEL01")
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, AnsweringYes(Sub() Click(manager, "Save")))
+                Assert.Equal(4, ftp.Received.Count)
+                Assert.Equal("JOB01", Scalar("SELECT string_agg(cjobbingbrokcode, ',') FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH1'"))
+                Assert.Equal("DEL01", Scalar("SELECT string_agg(cdeliverybrokcode, ',') FROM zensatro.tblbrokschemedel WHERE cschemecode = 'SCH1'"))
+
+                ' Browse finds it again and shows it.
+                desc.Text = ""
+                OtherMastersTests.Doing(Sub() Click(manager, "Browse"), pick:="SCH1")
+                Assert.Equal("RETAIL SCHEME", desc.Text)
+                Assert.Equal("JOB01", CStr(jobbing.GetRowCellValue(0, "CJOBBINGBROKCODE")).Trim())
+
+                Click(manager, "Edit")
+                acop.Text = "25"
+                jobbing.SetRowCellValue(1, "CJOBBINGBROKCODE", "JOB01")
+                Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, AnsweringYes(Sub() Click(manager, "Save")))
+                Assert.Equal(25D, Scalar("SELECT nacopcharges FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH1'"))
+                Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH1'"))
+
+                Assert.Contains("Master Details Deleted Successfully", AnsweringYes(Sub() Click(manager, "Delete")))
+                Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH1'"))
+                Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH1'"))
+            Finally
+                screen.Dispose()
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
 End Class
