@@ -294,3 +294,59 @@ BEGIN
     inmarginmoneymax, icresbrokslabbounce, nullif(icrevertcschemecode, ''), iccheckschemewithdp, icusername);
   oresult := '99' || CASE WHEN icuact = 'U' THEN 'Record Updated Successfully' ELSE 'Record Saved Successfully' END;
 END $$;
+
+-- Bulk brokerage update (frmLDBulkBrokUpdate): the back office's brokerage codes of its clients (ldfibs.code), by
+-- exchange, book group and product, each valid up to a date: jobbing, delivery, turnover and extra charges.
+CREATE TABLE IF NOT EXISTS ldbo.clientjob (firmnumber varchar(10), code varchar(20), exchange varchar(10), bookcode varchar(10), brokcode varchar(20), dvalidupto date, nproductcode numeric);
+CREATE TABLE IF NOT EXISTS ldbo.clientdel (LIKE ldbo.clientjob);
+CREATE TABLE IF NOT EXISTS ldbo.clientturn (LIKE ldbo.clientjob);
+CREATE TABLE IF NOT EXISTS ldbo.clientextra (LIKE ldbo.clientjob);
+INSERT INTO zensatro.ldfibs (firmnumber, code, oowncode, fibsacct, fibstype, ctermcode) VALUES ('1', 'CL01', 'CL01', 'ASHA RAO', 'Client', 'T101');
+INSERT INTO ldbo.clientjob VALUES ('1', 'CL01', 'NSE', 'N', 'JOB00', DATE '2999-12-31', 0);
+-- The rows of the last file that could not be taken, with the reason (the screen lists them after Import).
+CREATE TABLE IF NOT EXISTS zensatro.tbltempbulkbrok (cclientcode varchar(20), cterminalid varchar(20), cfirmnumber varchar(10),
+    cbrokcode varchar(20), cexchange varchar(10), cbooktype varchar(10), ccutoffdate varchar(20), cprodcode varchar(10), cstatus varchar(100));
+
+-- sp_upbulkbrok: reads the CSV file sent by FTP into the import folder (icfiledir; a header line, then terminal code,
+-- brokerage code, exchange, book type code, valid up to dd/mm/yyyy, default product) and checks each row: the
+-- terminal's client in the firm, the code in the brokerage type's master. Import (ictransmittold N) only checks;
+-- Transmit (Y) also sets each good row's code for the client, replacing the one valid up to the same date.
+CREATE PROCEDURE zensatro.sp_upbulkbrok(OUT oresult varchar, icbroktype varchar, icfirmnumber varchar, ictransmittold varchar,
+    icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql AS $$
+DECLARE r text[]; lcclient varchar; lcstatus varchar; lngood integer := 0; lnbad integer := 0; lnfound integer;
+  lctable varchar := CASE upper(icbroktype) WHEN 'JOBBING' THEN 'clientjob' WHEN 'DELIVERY' THEN 'clientdel' WHEN 'TURNOVER' THEN 'clientturn' ELSE 'clientextra' END;
+  lcmaster varchar := CASE upper(icbroktype) WHEN 'JOBBING' THEN 'jobmast' WHEN 'DELIVERY' THEN 'delmast' WHEN 'TURNOVER' THEN 'turnoverbrokmast' END;
+BEGIN
+  DELETE FROM zensatro.tbltempbulkbrok;
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
+    CONTINUE WHEN btrim(r[1]) = 'Terminal Code';
+    r := array_cat(r, ARRAY['', '', '', '', '', '']);
+    SELECT code INTO lcclient FROM zensatro.ldfibs WHERE firmnumber = icfirmnumber AND ctermcode = btrim(r[1]) LIMIT 1;
+    lcstatus := NULL;
+    IF lcclient IS NULL THEN
+      lcstatus := 'Terminal Code Not Found';
+    ELSIF btrim(r[5]) !~ '^\d{2}/\d{2}/\d{4}$' THEN
+      lcstatus := 'Invalid Valid Up to date';
+    ELSE
+      IF lcmaster IS NULL THEN
+        SELECT count(*) INTO lnfound FROM ldbo.tblclientchargesmaster WHERE cfirmnumber = icfirmnumber AND cchargecode = btrim(r[2]);
+      ELSE
+        EXECUTE format('SELECT count(*) FROM ldbo.%I WHERE firmnumber = $1 AND brokcode = $2', lcmaster) INTO lnfound USING icfirmnumber, btrim(r[2]);
+      END IF;
+      IF lnfound = 0 THEN lcstatus := 'Brokerage Code Not Found'; END IF;
+    END IF;
+    IF lcstatus IS NOT NULL THEN
+      INSERT INTO zensatro.tbltempbulkbrok VALUES (lcclient, btrim(r[1]), icfirmnumber, btrim(r[2]), btrim(r[3]), btrim(r[4]), btrim(r[5]), btrim(r[6]), lcstatus);
+      lnbad := lnbad + 1;
+      CONTINUE;
+    END IF;
+    lngood := lngood + 1;
+    CONTINUE WHEN ictransmittold <> 'Y';
+    EXECUTE format('DELETE FROM ldbo.%I WHERE firmnumber = $1 AND code = $2 AND exchange = $3 AND bookcode = $4 AND nproductcode = $5 AND dvalidupto = $6', lctable)
+      USING icfirmnumber, lcclient, btrim(r[3]), btrim(r[4]), coalesce(nullif(btrim(r[6]), '')::numeric, 0), to_date(btrim(r[5]), 'DD/MM/YYYY')::date;
+    EXECUTE format('INSERT INTO ldbo.%I VALUES ($1, $2, $3, $4, $5, $6, $7)', lctable)
+      USING icfirmnumber, lcclient, btrim(r[3]), btrim(r[4]), btrim(r[2]), to_date(btrim(r[5]), 'DD/MM/YYYY')::date, coalesce(nullif(btrim(r[6]), '')::numeric, 0);
+  END LOOP;
+  oresult := '99' || lngood || CASE WHEN ictransmittold = 'Y' THEN ' Records Updated, ' ELSE ' Records Valid, ' END || lnbad || ' Records Failed';
+END $$;

@@ -312,4 +312,42 @@ Public Class LdBrokerageTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub BulkBrokerageUpdateTakesTheCsvFilesRowsForTheirClients()
+        Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "bulkbrok.csv")
+        IO.File.WriteAllLines(csv, {"Terminal Code,Brokerage Code,Exchange,Book Type Code,Valid Up to date,Default Product,",
+                                    "T101,JOB01,NSE,N,31/12/2999,0,", "T999,JOB01,NSE,N,31/12/2999,0,"})
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            LogIn()
+            Dim menu As New WindowsApplication1.frmMenu()
+            Dim screen As Form = Nothing
+            LoginTests.Answering(Sub()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuldBulkBrokUpdate")
+                                 End Sub)
+            Dim manager = Field(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
+            Try
+                OtherMastersTests.Doing(Sub() Click(manager, "File"), file:=csv)
+                Assert.Contains("bulkbrok.csv", ftp.Received)
+                Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leBrokType").EditValue = "JOBBING"
+                Assert.Equal({"Please select Firm Number"}, AnsweringYes(Sub() Click(manager, "Import")))
+                Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirmnumber").EditValue = "1"
+
+                ' Import checks the rows and lists the one whose terminal has no client; nothing changes yet.
+                Assert.Equal({"1 Records Valid, 1 Records Failed"}, AnsweringYes(Sub() Click(manager, "Import")))
+                Dim failed = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwImpDet")
+                Assert.Equal(1, failed.RowCount)
+                Assert.Equal("Terminal Code Not Found", CStr(failed.GetRowCellValue(0, "Status")))
+                Assert.Equal("JOB00", Scalar("SELECT brokcode FROM ldbo.clientjob WHERE code = 'CL01'"))
+
+                ' Transmit sets the client's jobbing code valid up to that date.
+                Assert.Equal({"1 Records Updated, 1 Records Failed"}, AnsweringYes(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdTransmittold").PerformClick()))
+                Assert.Equal("JOB01", Scalar("SELECT string_agg(brokcode, ',') FROM ldbo.clientjob WHERE code = 'CL01' AND dvalidupto = DATE '2999-12-31'"))
+            Finally
+                screen.Dispose()
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
 End Class
