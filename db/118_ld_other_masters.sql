@@ -298,3 +298,7 @@ BEGIN
     oresult := 'Unknown action ' || coalesce(ip15, '');
   END IF;
 END $$;
+
+-- ISIN Master: the L&D firms it lists for its firm box and grid (the query builder's getALLFirmnumber reads them).
+CREATE TABLE IF NOT EXISTS zensatro.ldprdmast (acprcode varchar(10), acprname varchar(100), active varchar(1), accgroupcode varchar(20), clientcode varchar(20));
+INSERT INTO zensatro.ldprdmast (acprcode, acprname, active) VALUES ('1', 'CCM SECURITIES LTD', 'Y');

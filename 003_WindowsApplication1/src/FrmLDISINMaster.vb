@@ -83,6 +83,7 @@ Partial Public Class FrmLDISINMaster
         WaitForm.Instance("", Me) = True
         ' This call is required by the designer.
         InitializeComponent()
+        JoinISINPieces()
 
         ' Add any initialization after the InitializeComponent() call.
     End Sub

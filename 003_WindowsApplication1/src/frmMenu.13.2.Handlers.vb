@@ -305,13 +305,6 @@ Partial Public Class frmMenu
         mnuldNbfcPoaslipmast.Enabled = False
     End Sub
 
-    Private Sub mnuLDISINMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDISINMaster.ItemClick
-        MainformDisplay()
-        FrmLDISINMaster.MdiParent = Me
-        FrmLDISINMaster.Show()
-        mnuLDISINMaster.Enabled = False
-    End Sub
-
     Private Sub mnuLdPoaCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdPoaCategoryMaster.ItemClick
         MainformDisplay()
         FrmLdPOACategory.MdiParent = Me

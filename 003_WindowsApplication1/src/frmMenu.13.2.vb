@@ -148,4 +148,11 @@ Partial Public Class frmMenu
         mnuLdEmployerMaster.Enabled = False
     End Sub
 
+    Private Sub mnuLDISINMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDISINMaster.ItemClick
+        MainformDisplay()
+        FrmLDISINMaster.MdiParent = Me
+        FrmLDISINMaster.Show()
+        mnuLDISINMaster.Enabled = False
+    End Sub
+
 End Class

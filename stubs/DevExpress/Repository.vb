@@ -376,6 +376,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function CreateEditor() As BaseEdit
             Return New ComboBoxEdit()
         End Function
+        ' The look of the list's disabled items (the list draws none disabled).
+        Public ReadOnly Property AppearanceItemDisabled As New AppearanceObject
     End Class
 
     Public Class RepositoryItemImageComboBox

@@ -119,7 +119,7 @@ Public Class LdOtherMastersTests
             f.Dispose()
         Next
         For Each item In {"mnuLdCategoryMaster", "mnuLdChequeBookMaster", "mnuCommoditymaster", "mnuLDcustodianmast", "mnuldPrefixNumbermast",
-                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup", "mnuLdEmployerMaster"}
+                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup", "mnuLdEmployerMaster", "mnuLDISINMaster"}
             CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
         Next
     End Sub
@@ -479,6 +479,27 @@ Public Class LdOtherMastersTests
             Dim saved = Toolbar(bar, "Save", "Yes", "OK")
             Assert.True(1L = CLng(Scalar("select count(*) from ldemployermaster where firmcode = '1' and employercode = 'E1' and employername = 'ACME LTD' and address1 = '1 MAIN ROAD'")), String.Join(" | ", saved))
             Assert.Contains(saved, Function(m) m.EndsWith("Employer Saved"))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    ''' <summary>The ISIN master (another program's screen) opens from its menu item with its toolbar; its list and records
+    ''' come from the L&D query builder's hidden strings. Its Close asks and gives the menu item back.</summary>
+    <Fact>
+    Public Sub IsinMasterOpensFromItsMenuItemAndCloses()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Open(menu, "mnuLDISINMaster", shown)
+            Assert.True(screen.GetType().Name = "FrmLDISINMaster" AndAlso screen.Visible AndAlso shown.Count = 0, String.Join(" | ", shown))
+            Dim firms As DataTable = CType(Member(screen, "grConFirm"), DevExpress.XtraGrid.GridControl).DataSource
+            Assert.Equal("1", CStr(firms.Rows(0)("acprcode")))
+            Dim bar As DevExpress.XtraBars.BarManager = Member(screen, "LDBarManager")
+            Assert.Equal({"New", "Edit", "Save", "View", "Report", "Refresh", "Close"}, bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Select(Function(i) i.Name).ToArray())
+            Assert.False(CType(Member(menu, "mnuLDISINMaster"), DevExpress.XtraBars.BarItem).Enabled)
+            Dim closing = Toolbar(bar, "Close", "Yes")
+            Assert.True(screen.IsDisposed AndAlso CType(Member(menu, "mnuLDISINMaster"), DevExpress.XtraBars.BarItem).Enabled, String.Join(" | ", shown) & " || " & String.Join(" | ", closing))
         Finally
             CloseAll(menu)
         End Try
