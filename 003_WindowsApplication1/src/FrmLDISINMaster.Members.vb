@@ -105,12 +105,14 @@ Partial Public Class FrmLDISINMaster
         MdtISINInfo = mdtCheckList
         Return True
     End Function
-    ' The save: the "NAME=value" fields handed to the table's procedure (ZENSATRO.SP_<table>); its reply comes back as is.
+    ' The save: the values of the "NAME=value" fields handed to the table's procedure (ZENSATRO.SP_<table>) by position,
+    ' as the employer master's procedure caller sends them; its reply comes back as is.
     Private Function SaveToDatabase(ByVal pcTable As String, ByVal paFields As ArrayList, ByVal pcUser As String, ByVal pcPassword As String,
                                     ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String
-        Dim laParams As New ArrayList
-        For Each lcField As String In paFields
-            laParams.Add(lcField)
+        Dim laParams As New ArrayList From {"oresult¥O¥C¥"}
+        For lnIndex As Integer = 0 To paFields.Count - 1
+            Dim lcField As String = CStr(paFields(lnIndex))
+            laParams.Add("ip" & (lnIndex + 1) & "¥I¥C¥" & lcField.Substring(lcField.IndexOf("=") + 1))
         Next
         Return CStr(LD_ExecProcedure("ZENSATRO.SP_" & pcTable, laParams, pcUser, pcPassword, pcDataString, pnCalledFrom))
     End Function
@@ -233,7 +235,7 @@ Partial Public Class FrmLDISINMaster
     Private Const gSingleQuot As String = ", "
     Private Const gSingleNotQuot As String = "','"
     Private Const cPipe As String = "|"
-    Private Const Const_Colon As String = ":"
+    Private Const Const_Colon As String = "~"
     Private Const Const_Comma As String = ", "
     Private Const Const_SegmentInClause As String = "'{0}'"
     Private Const Const_SearchDelimiter As String = "|"
