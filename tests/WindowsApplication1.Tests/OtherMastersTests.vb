@@ -222,29 +222,25 @@ Public Class OtherMastersTests
         End Try
     End Sub
 
-    ''' <summary>
-    ''' A Branch login: the reject reason master opens and loads its list through the service's host, and Browse
-    ''' finds there the reason saved on the HO login. (Its procedure calls stop at the service: see the README.)
-    ''' </summary>
+    ''' <summary>On a Branch login the reject reason master adds, finds and deletes a reason through the service's host.</summary>
     <Fact>
-    Public Sub BranchLoginListsAndFindsThroughTheService()
-        Dim opened = Me.Opened("mnureason", "frmRejReasonMaster")
-        Try
-            Click(opened.Screen, "Add")
-            Type(opened.Screen, "ntxtReasonCode", "51")
-            Type(opened.Screen, "ctxtReasonDescription", "Stamp missing")
-            Click(opened.Screen, "Save")
-        Finally
-            Leave(opened)
-        End Try
+    Public Sub BranchLoginSavesFindsAndDeletesThroughTheService()
         Using host = BranchLoginTests.StartedHost()
-            opened = Nothing
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
             Try
                 opened = Me.Opened("mnureason", "frmRejReasonMaster", branch:=True)
-                ' The browse window lists the reasons read through the service; the action audit that follows is a
-                ' procedure call, which stops at the service (its message is not checked here).
-                Assert.Equal("Browse :Reject Reason Master Details", Click(opened.Screen, "Browse", pick:="51").First())
-                Assert.Equal("Stamp missing", CStr(Member(opened.Screen, "ctxtReasonDescription").Text))
+                Dim screen = opened.Screen
+                Click(screen, "Add")
+                Type(screen, "ntxtReasonCode", "51")
+                Type(screen, "ctxtReasonDescription", "Stamp missing")
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Click(screen, "Save"))
+                Assert.Equal("Stamp missing", CStr(Rows("select creason from tblreason where nreasoncode = 51").Rows(0)(0)))
+
+                Type(screen, "ntxtReasonCode", "")
+                Assert.Equal({"Browse :Reject Reason Master Details"}, Click(screen, "Browse", pick:="51"))
+                Assert.Equal("Stamp missing", CStr(Member(screen, "ctxtReasonDescription").Text))
+                Click(screen, "Delete")
+                Assert.Equal(0, Rows("select 1 from tblreason where nreasoncode = 51").Rows.Count)
             Finally
                 Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
                 If opened.Screen IsNot Nothing Then Leave(opened)
