@@ -231,6 +231,23 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
+    Public Sub CompanyInformationShowsTheSignedInCompanyAndGivesBackItsMenuItemsOnClosing()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            CType(Member(menu, "mnCompany"), DevExpress.XtraBars.BarItem).PerformClick()
+            Application.DoEvents()
+            Dim screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmCompany)().Single()
+            Assert.Equal("LOCAL TEST COMPANY", screen.Controls.Find("txt0", True)(0).Text)
+            Assert.Equal("0010", screen.Controls.Find("txt15", True)(0).Text)
+            Assert.False(CType(Member(menu, "mnumandatory"), DevExpress.XtraBars.BarItem).Enabled)
+            screen.Close()
+            Assert.True(CType(Member(menu, "mnumandatory"), DevExpress.XtraBars.BarItem).Enabled AndAlso CType(Member(menu, "mnCompany"), DevExpress.XtraBars.BarItem).Enabled)
+        Finally
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DomainNameIsAddedFoundAgainAndDeleted()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
@@ -672,5 +689,30 @@ Public Class AdminUtilitiesTests
             Next
             menu.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub SendSmsSavesTheMessagesOfItsTypes()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmSendSMS)(menu, "mnuSendSMS")
+                Dim messages = Function() CType(CType(Member(screen, "grConMessage"), DevExpress.XtraGrid.GridControl).DataSource, DataView).Table
+                Dim edit = CType(Member(screen, "chkMessageEdit"), DevExpress.XtraEditors.CheckEdit)
+                ' Unticked, Edit opens the messages; ticked again, it saves them.
+                LoginTests.Answering(Sub() edit.Checked = False)
+                Dim edited = messages()
+                edited.Select("NSMSTYPE = 2").Single()("Message") = "Dear <CLIENTNAME>, your bank is changed, as asked"
+                Assert.Contains("Message Setting Saved Successfully", AnsweringYes(Sub() edit.Checked = True))
+                ' The messages are read again from the database.
+                Assert.NotSame(edited, messages())
+                Assert.Equal("Dear <CLIENTNAME>, your bank is changed, as asked", messages().Select("NSMSTYPE = 2").Single()("Message"))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
     End Sub
 End Class
