@@ -448,6 +448,39 @@ Public Class BranchTerminalTests
         Assert.DoesNotContain("GT01", afterDelete)
     End Sub
 
+    ''' <summary>The common branch and back office terminal masters' Excel puts their list into the program's spreadsheet window.</summary>
+    <Theory>
+    <InlineData("mnecommbrmaster", "HO")>
+    <InlineData("mnuLdBackOfficeTerminal", "T0001")>
+    Public Sub ListIsShownInTheSpreadsheet(item As String, code As String)
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim cells As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               Dim sheet = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "FrmSpreadSheet" AndAlso f.Visible)
+                               If sheet Is Nothing Then Return
+                               Dim cellsOf = CType(sheet.GetType().GetProperty("SpreadsheetCtrl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(sheet), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
+                               For r = 1 To 20
+                                   For Each c In "ABCDEFGH"
+                                       If cellsOf.Cells(c & r).Value IsNot Nothing Then cells.Add(CStr(cellsOf.Cells(c & r).Value).Trim())
+                                   Next
+                               Next
+                               sheet.Close()
+                           End Sub
+        t.Start()
+        Try
+            menu.Show()
+            Dim screen = OpenFromMenu(menu, item)
+            Toolbar(screen, "Excel")
+            screen.Dispose()
+            menu.Hide()
+        Finally
+            t.Stop()
+        End Try
+        Assert.Contains(code, cells)
+    End Sub
+
     ''' <summary>The IP and branch group masters' Excel button writes the list to the output folder; the file read back holds its codes.</summary>
     <Theory>
     <InlineData("mnuIpMaster", "10.0.0.1")>
