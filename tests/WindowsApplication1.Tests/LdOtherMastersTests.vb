@@ -97,7 +97,7 @@ Public Class LdOtherMastersTests
             f.Dispose()
         Next
         For Each item In {"mnuLdCategoryMaster", "mnuLdChequeBookMaster", "mnuCommoditymaster", "mnuLDcustodianmast", "mnuldPrefixNumbermast",
-                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup"}
+                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup", "mnuLdEmployerMaster"}
             CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
         Next
     End Sub
@@ -178,7 +178,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub CustodianMasterAddsAndDeletesAParticipant()
+    Public Sub CustodianMasterAddsEditsAndDeletesAParticipant()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLDcustodianmast", Nothing)
@@ -194,6 +194,11 @@ Public Class LdOtherMastersTests
             Assert.True(1L = CLng(Scalar("select count(*) from tblcustodian where cfirmnumber = '1' and cexchcode = 'NSE' and ccustodian = 'P100' and ccustodianname = 'ABC CUSTODIAL'")), String.Join(" | ", saved))
             Assert.Equal("P100", Member(screen, "ctxtparticipantcode").Text)
 
+            Toolbar(screen, "brMainMenu", "Edit")
+            Member(screen, "ctxtcustinstitution").Text = "XYZ CUSTODIAL"
+            saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True("XYZ CUSTODIAL" = CStr(Scalar("select max(ccustodianname) from tblcustodian where ccustodian = 'P100'")), String.Join(" | ", saved))
+
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
             Assert.Equal(0L, CLng(Scalar("select count(*) from tblcustodian")))
         Finally
@@ -202,7 +207,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub PrefixMasterAddsAndDeletesASettlementsPrefixes()
+    Public Sub PrefixMasterAddsEditsAndDeletesASettlementsPrefixes()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuldPrefixNumbermast", Nothing)
@@ -218,6 +223,11 @@ Public Class LdOtherMastersTests
             Dim saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True(1L = CLng(Scalar("select count(*) from ldbo.billprefix where firmnumber = '1' and exchange = 'NSE' and groupcode = 'N' and groupname = 'NORMAL' and vallan = '2026001' and billprefix = 'BL'")), String.Join(" | ", saved))
 
+            Toolbar(screen, "brMainMenu", "Edit")
+            Member(screen, "ctxtBillPrefix").Text = "BX"
+            saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True("BX" = CStr(Scalar("select max(billprefix) from ldbo.billprefix where vallan = '2026001'")), String.Join(" | ", saved))
+
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
             Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.billprefix")))
         Finally
@@ -226,7 +236,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub CategoryMasterAddsAndEditsACategoryForAFirm()
+    Public Sub CategoryMasterAddsEditsAndDeletesACategoryForAFirm()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLdCategoryMaster", Nothing)
@@ -245,13 +255,16 @@ Public Class LdOtherMastersTests
             Member(screen, "ctxtDescp").Text = "Category uno"
             saved = Toolbar(bar, "Save", "Yes", "OK")
             Assert.True("Category uno" = CStr(Scalar("select max(ccategorydescription) from tblcategorymaster where ccategorycode = 'C1'")), String.Join(" | ", saved))
+
+            Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
+            Assert.True(0L = CLng(Scalar("select count(*) from tblcategorymaster where ccategorycode = 'C1'")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
     End Sub
 
     <Fact>
-    Public Sub ChequeBookMasterAddsAndEditsABanksBook()
+    Public Sub ChequeBookMasterAddsEditsAndDeletesABanksBook()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLdChequeBookMaster", Nothing)
@@ -269,6 +282,9 @@ Public Class LdOtherMastersTests
             Member(screen, "ntxtEndCheque").Text = "100060"
             saved = Toolbar(bar, "Save", "Yes", "OK")
             Assert.True(100060 = CDec(Scalar("select max(nendchequeno) from tblchqbook where cbankcode = 'HDFC01'")), String.Join(" | ", saved))
+
+            Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
+            Assert.True(0L = CLng(Scalar("select count(*) from tblchqbook where cbankcode = 'HDFC01'")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
@@ -342,5 +358,80 @@ Public Class LdOtherMastersTests
         Finally
             CloseAll(menu)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub EmployerMasterAddsAnEmployerForAFirm()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Open(menu, "mnuLdEmployerMaster", shown)
+            ' Its list's query is the L&D query builder's, from the hidden string table: only its ORDER BY runs.
+            Assert.True(screen.GetType().Name = "FrmLDEmployerMaster" AndAlso shown.All(Function(m) m.Contains("Query :- Order by firmcode,employercode")), String.Join(" | ", shown))
+            Dim bar As DevExpress.XtraBars.BarManager = Member(Member(screen, "mnuBarAutomate"), "brMainMenu")
+            Toolbar(bar, "Add")
+            Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Member(screen, "ctxtEmployerCode").Text = "E1"
+            Member(screen, "ctxtEmployerName").Text = "ACME LTD"
+            Member(screen, "ctxtAdd1").Text = "1 MAIN ROAD"
+            Member(screen, "ntxtPinCode").Text = "400001"
+            Assert.Contains(Toolbar(bar, "Save", "Yes", "OK"), Function(m) m.EndsWith("Enter Correct Email-Id"))
+            Member(screen, "ctxtEmailIId").Text = "hr@acme.example"
+            Dim saved = Toolbar(bar, "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from ldemployermaster where firmcode = '1' and employercode = 'E1' and employername = 'ACME LTD' and address1 = '1 MAIN ROAD'")), String.Join(" | ", saved))
+            Assert.Contains(saved, Function(m) m.EndsWith("Employer Saved"))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    ''' <summary>A Branch login (the service's host started as BranchLoginTests starts it) lists the opening balance's
+    ''' accounts through the service: the screen's query goes to the host, which runs it on the database.</summary>
+    <Fact>
+    Public Sub BranchLoginListsTheOpeningBalanceAccountsThroughTheService()
+        Dim program = GetType(WindowsApplication1.frmLogin).Assembly
+        Dim lcExe As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
+        Dim loStart As New Diagnostics.ProcessStartInfo("mono", """" & lcExe & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(lcExe)}
+        loStart.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim loginType = program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
+        Dim lcOut As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput\")
+        IO.Directory.CreateDirectory(lcOut)
+        GetType(WindowsApplication1.Utility).GetField("XMLDirectory").SetValue(Nothing, lcOut)
+        Using loHost = Diagnostics.Process.Start(loStart)
+            Dim menu As WindowsApplication1.frmMenu = Nothing
+            Try
+                For i = 1 To 60
+                    Try
+                        Using loProbe As New Net.Sockets.TcpClient("127.0.0.1", 8733)
+                            Exit For
+                        End Using
+                    Catch ex As Net.Sockets.SocketException
+                        Threading.Thread.Sleep(500)
+                    End Try
+                Next
+                Using login As New WindowsApplication1.frmLogin()
+                    Dim ok As Boolean
+                    LoginTests.Answering(Sub()
+                                             ok = login.OnLoginLoad()
+                                             loginType.SetValue(Nothing, 1)
+                                             ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                         End Sub)
+                    Assert.True(ok)
+                End Using
+                menu = New WindowsApplication1.frmMenu()
+                LoginTests.Answering(Sub() menu.Show())
+                Dim screen = Open(menu, "mnuOpeningBalance", Nothing)
+                Member(screen, "ChkcmbFirm").EditValue = "1"
+                Member(screen, "leexchange").EditValue = "NSE"
+                Member(screen, "LeBranch").EditValue = "HO"
+                Dim shown = Answering(Sub() CType(Member(screen, "BtnRefresh1"), DevExpress.XtraEditors.SimpleButton).PerformClick(), "OK")
+                Dim rows = CType(Member(screen, "grConOpeningBalance"), DevExpress.XtraGrid.GridControl).DataSource
+                Assert.True(rows IsNot Nothing AndAlso CType(rows, DataTable).Rows.Cast(Of DataRow)().Any(Function(r) CStr(r("Account Name")) = "TERMINAL ONE"), String.Join(" | ", shown))
+            Finally
+                If menu IsNot Nothing Then CloseAll(menu) : menu.Close()
+                loginType.SetValue(Nothing, 0)
+                If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
+            End Try
+        End Using
     End Sub
 End Class
