@@ -556,11 +556,12 @@ Public Class BranchTerminalTests
         Assert.DoesNotContain("NEATPC01", afterDelete)
     End Sub
 
-    ''' <summary>The IP, common branch and back office terminal masters' Browse lists the records and shows the one picked.</summary>
+    ''' <summary>The IP, common branch, back office terminal and branch group masters' Browse lists the records and shows the one picked.</summary>
     <Theory>
     <InlineData("mnuIpMaster", "ctxtIpAddress", "10.0.0.1")>
     <InlineData("mnecommbrmaster", "ctxtBranchCode", "HO")>
     <InlineData("mnuLdBackOfficeTerminal", "cTxtTerminalNo", "T0001")>
+    <InlineData("mnuctclbranchcode", "ctxtctclbranch", "HOGROUP")>
     Public Sub BrowsedRecordIsShown(item As String, box As String, expected As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
