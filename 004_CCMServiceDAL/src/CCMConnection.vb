@@ -712,8 +712,8 @@ Public Class CCMConnection
                     ' order; the names only label the parameters.
                     lNumberOfRowAffected = .ExecuteNonQuery()
 
-                    ' 0 is declare, 1 is posting and 2 is general. Posting commits on OK, 99 (the
-                    ' client's procedures' success), VL, FL, OE or an ER code other than 20001, and
+                    ' 0 is declare, 1 is posting and 2 is general. Posting commits on OK, 99 and 97
+                    ' (the client's procedures' work), VL, FL, OE or an ER code other than 20001, and
                     ' rolls back otherwise.
                     If p_CalledFrom = 0 Then 'called in declare transaction
                         If lvListReturn Is Nothing Then
@@ -732,6 +732,7 @@ Public Class CCMConnection
                         If lvListReturn IsNot Nothing Then
                             If .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "OK" Or _
                                 .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "99" Or _
+                                .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "97" Or _
                                 .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "VL" Or _
                                 .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "FL" Or _
                                 .Parameters(lvListReturn(0)).Value.ToString().Substring(0, 2) = "OE" Then

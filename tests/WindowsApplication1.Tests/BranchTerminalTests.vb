@@ -98,11 +98,11 @@ Public Class BranchTerminalTests
 
     ''' <summary>
     ''' On a Branch login (through the service's host, started as BranchLoginTests starts it) the IP master saves, lists
-    ''' and deletes an address: the service runs the screen's procedure with the arguments the client hands it and
-    ''' commits on the procedure's "99".
+    ''' and deletes an address, and the CIP score branch master a branch's scores: the service runs the screens' procedures
+    ''' with the arguments the client hands it and commits on their "99" and "97".
     ''' </summary>
     <Fact>
-    Public Sub IpAddressIsSavedListedAndDeletedOnABranchLogin()
+    Public Sub IpAddressAndCipScoresAreSavedAndDeletedOnABranchLogin()
         Dim exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
         Dim start As New Diagnostics.ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(exe)}
         start.EnvironmentVariables("MONO_IOMAP") = "all"
@@ -131,6 +131,7 @@ Public Class BranchTerminalTests
                     Assert.True(ok)
                 End Using
                 SavedListedAndDeleted("mnuIpMaster", "ctxtIpAddress", "10.0.0.3", "grvwIPMaster")
+                CipScoresSavedModifiedAndDeleted()
             Finally
                 loginType.SetValue(Nothing, 0)
                 If Not host.HasExited Then host.Kill() : host.WaitForExit()
@@ -223,6 +224,10 @@ Public Class BranchTerminalTests
     <Fact>
     Public Sub CipScoresOfABranchAreSavedModifiedAndDeleted()
         LogIn()
+        CipScoresSavedModifiedAndDeleted()
+    End Sub
+
+    Private Shared Sub CipScoresSavedModifiedAndDeleted()
         Dim listed As New List(Of String), afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      Dim menu As New WindowsApplication1.frmMenu()
