@@ -98,11 +98,11 @@ Public Class BranchTerminalTests
 
     ''' <summary>
     ''' On a Branch login (through the service's host, started as BranchLoginTests starts it) the IP master saves, lists
-    ''' and deletes an address: the service runs the screen's procedure with the arguments the client hands it and
-    ''' commits on the procedure's "99".
+    ''' and deletes an address, and the CIP score branch master a branch's scores: the service runs the screens' procedures
+    ''' with the arguments the client hands it and commits on their "99" and "97".
     ''' </summary>
     <Fact>
-    Public Sub IpAddressIsSavedListedAndDeletedOnABranchLogin()
+    Public Sub IpAddressAndCipScoresAreSavedAndDeletedOnABranchLogin()
         Dim exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
         Dim start As New Diagnostics.ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(exe)}
         start.EnvironmentVariables("MONO_IOMAP") = "all"
@@ -131,6 +131,7 @@ Public Class BranchTerminalTests
                     Assert.True(ok)
                 End Using
                 SavedListedAndDeleted("mnuIpMaster", "ctxtIpAddress", "10.0.0.3", "grvwIPMaster")
+                CipScoresSavedModifiedAndDeleted()
             Finally
                 loginType.SetValue(Nothing, 0)
                 If Not host.HasExited Then host.Kill() : host.WaitForExit()
@@ -223,6 +224,10 @@ Public Class BranchTerminalTests
     <Fact>
     Public Sub CipScoresOfABranchAreSavedModifiedAndDeleted()
         LogIn()
+        CipScoresSavedModifiedAndDeleted()
+    End Sub
+
+    Private Shared Sub CipScoresSavedModifiedAndDeleted()
         Dim listed As New List(Of String), afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      Dim menu As New WindowsApplication1.frmMenu()
@@ -448,6 +453,39 @@ Public Class BranchTerminalTests
         Assert.DoesNotContain("GT01", afterDelete)
     End Sub
 
+    ''' <summary>The common branch and back office terminal masters' Excel puts their list into the program's spreadsheet window.</summary>
+    <Theory>
+    <InlineData("mnecommbrmaster", "HO")>
+    <InlineData("mnuLdBackOfficeTerminal", "T0001")>
+    Public Sub ListIsShownInTheSpreadsheet(item As String, code As String)
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim cells As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               Dim sheet = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "FrmSpreadSheet" AndAlso f.Visible)
+                               If sheet Is Nothing Then Return
+                               Dim cellsOf = CType(sheet.GetType().GetProperty("SpreadsheetCtrl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(sheet), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
+                               For r = 1 To 20
+                                   For Each c In "ABCDEFGH"
+                                       If cellsOf.Cells(c & r).Value IsNot Nothing Then cells.Add(CStr(cellsOf.Cells(c & r).Value).Trim())
+                                   Next
+                               Next
+                               sheet.Close()
+                           End Sub
+        t.Start()
+        Try
+            menu.Show()
+            Dim screen = OpenFromMenu(menu, item)
+            Toolbar(screen, "Excel")
+            screen.Dispose()
+            menu.Hide()
+        Finally
+            t.Stop()
+        End Try
+        Assert.Contains(code, cells)
+    End Sub
+
     ''' <summary>The IP and branch group masters' Excel button writes the list to the output folder; the file read back holds its codes.</summary>
     <Theory>
     <InlineData("mnuIpMaster", "10.0.0.1")>
@@ -523,11 +561,12 @@ Public Class BranchTerminalTests
         Assert.DoesNotContain("NEATPC01", afterDelete)
     End Sub
 
-    ''' <summary>The IP, common branch and back office terminal masters' Browse lists the records and shows the one picked.</summary>
+    ''' <summary>The IP, common branch, back office terminal and branch group masters' Browse lists the records and shows the one picked.</summary>
     <Theory>
     <InlineData("mnuIpMaster", "ctxtIpAddress", "10.0.0.1")>
     <InlineData("mnecommbrmaster", "ctxtBranchCode", "HO")>
     <InlineData("mnuLdBackOfficeTerminal", "cTxtTerminalNo", "T0001")>
+    <InlineData("mnuctclbranchcode", "ctxtctclbranch", "HOGROUP")>
     Public Sub BrowsedRecordIsShown(item As String, box As String, expected As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
