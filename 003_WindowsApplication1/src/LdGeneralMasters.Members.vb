@@ -50,6 +50,14 @@ End Interface
 
 ' The L&D masters that came from another program (region, narration, account group, ...) name this
 ' program's helpers under that program's names; each name here hands on to ours.
+Partial Public Class frmLDJVTransfer
+    ' Whether the file that the transfer wrote stands in its folder (the JV transfer's own check; VB's FileCopy
+    ' stays what the other screens call).
+    Public Function FileCopy(ByVal pcFolder As String, ByVal pcFileName As String) As Boolean
+        Return IO.File.Exists(IO.Path.Combine(pcFolder, pcFileName))
+    End Function
+End Class
+
 Public Module LdGeneralMastersGlobals
     ' The connection object that the TORVEDOR query builders take first (each screen's own name for it).
     Public gstrPartyCode As New TORVEDOR.clsconnection
@@ -189,10 +197,6 @@ Public Module LdGeneralMastersGlobals
     Public Function FetchData(ByVal pcSql As String, ByVal pcConfigDB As String) As DataTable
         Dim lcErr As String = ""
         Return GetDataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), lcErr, pcConfigDB)
-    End Function
-    ' Whether the file that the transfer wrote stands in its folder.
-    Public Function FileCopy(ByVal pcFolder As String, ByVal pcFileName As String) As Boolean
-        Return IO.File.Exists(IO.Path.Combine(pcFolder, pcFileName))
     End Function
     Public Function CallService(ByVal pcProcName As String, ByVal paParams As ArrayList, ByVal pcUser As String, ByVal pcPassword As String,
                                 ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String

@@ -100,7 +100,7 @@ Public Class frmLDBulkBrokUpdate
         End If
         mlocalpath = frmMenu.Cmdlg.FileName
         moutputfile = gcLocalOutPutFolder & "\" & mcfilename
-        Microsoft.VisualBasic.FileSystem.FileCopy(mlocalpath, moutputfile)
+        FileCopy(mlocalpath, moutputfile)
         ' If the transfer fails, Import stays disabled and the Transmit button keeps its state.
         If Not Ftptransfer(gcLocalOutPutFolder, mcfilename) Then
             Exit Sub
