@@ -17,12 +17,19 @@ Public Class LoginTests
         Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-GB")
         Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
         Dim built = AppDomain.CurrentDomain.BaseDirectory
+        ' Other test runs on this machine read these places at the same time: a copy takes its place by a rename, as a
+        ' file half written over crashes Mono's reader of a file's version (FileVersionInfo) in the login.
+        Dim place = Sub(source As String, target As String)
+                        Dim part = target & "." & Process.GetCurrentProcess().Id
+                        File.Copy(source, part, True)
+                        If File.Exists(target) Then File.Replace(part, target, Nothing) Else File.Move(part, target)
+                    End Sub
         For Each f In {"ZENSATRO.EXE", "LdMaster.ini"}
-            File.Copy(Path.Combine(built, f), Path.Combine(Application.StartupPath, f), True)
+            place(Path.Combine(built, f), Path.Combine(Application.StartupPath, f))
         Next
         Dim home = Path.Combine(Path.GetTempPath(), "cmhome-tests")
         Directory.CreateDirectory(Path.Combine(home, "ZENSATRO"))
-        File.Copy(Path.Combine(built, "ZENSATRO.EXE"), Path.Combine(home, "ZENSATRO", "ZENSATRO.EXE"), True)
+        place(Path.Combine(built, "ZENSATRO.EXE"), Path.Combine(home, "ZENSATRO", "ZENSATRO.EXE"))
         Environment.SetEnvironmentVariable("CMHOME", home)
         ' The login makes c:\Temp when Dir does not find it; under Mono Dir looks for it as Temp in a folder "c:".
         Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "c:", "Temp"))
