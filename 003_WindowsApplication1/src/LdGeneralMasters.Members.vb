@@ -358,6 +358,11 @@ Partial Public Class CcmKeyEventArgs
             Return mbClearYes
         End Get
     End Property
+    Public ReadOnly Property IsAddButtonClick As Boolean
+        Get
+            Return mbClearYes
+        End Get
+    End Property
 End Class
 
 Partial Public Class frmLDAccGroupMaster
@@ -376,6 +381,8 @@ Public NotInheritable Class CcmMenu
 End Class
 
 Partial Public Class UCMenuBar
+    ' The automated e-mail master hides the bar's refresh under this name.
+    Public Const mnuAllData As String = MenuCaption.Refresh
     ' The dealer master reaches its menu item through the menu bar's parent form.
     Public ReadOnly Property mnuChildMenuItemClick As UCMenuBar
         Get
@@ -1085,4 +1092,317 @@ Partial Public Class frmLDDealermaster
     Private Function CcmMessageBox(ByVal pcMsg As String, ByVal pcCaption As String, ByVal poButtons As MessageBoxButtons, ByVal poIcon As MessageBoxIcon, ByVal pFrm As DevExpress.XtraEditors.XtraForm) As DialogResult
         Return ZensatroShowMessage(pcMsg, pcCaption, poButtons, poIcon, pFrm)
     End Function
+End Class
+' The instrument master is another program's screen: its pieces read the toolbar, common functions, builders and
+' tooltip that the form makes under other names, call its display and firm fills under other names, and their
+' handlers carry no Handles clause; its records and firms come from getLdInstrumentMaster and getALLFirmnumber
+' (the hidden string table).
+Partial Public Class FrmLdInstrumentMaster
+    Public ReadOnly Property Menu() As DevExpress.XtraBars.BarButtonItem Implements IMenuDetails.Menu
+        Get
+            Return frmMenu.mnuInstrumentMaster
+        End Get
+    End Property
+
+    ' Joins the names the pieces read to the objects the form makes, and the pieces' handlers to their events.
+    Private Sub JoinInstrumentPieces()
+        mbtooles = ldtoolbar
+        l_Tool = ldtoolbar
+        cmn = objdepository
+        l_ComFunctions = objdepository
+        objInstrument = oLdMasterdetails
+        ob_RSrcTypemasterDetails = oLdMasterdetails
+        objInstrumentMaster = oLdMasterdetails
+        cToolTipctr = tooltip
+        AddHandler LDBarManger.ItemClick, AddressOf ToolbarMasters_ItemClick
+        AddHandler dnFillDisplay.ButtonClick, AddressOf dnFillDisplay_ButtonClick
+        AddHandler grVwFirm.FocusedRowChanged, AddressOf grVwFirm_FocusedRowChanged
+        AddHandler grVwFirm.RowCellClick, AddressOf grVwFirm_RowCellClick
+        AddHandler grVwInstrumentDetails.FocusedRowChanged, AddressOf DGLDInstrument_RowEnter
+        AddHandler cTxtInstrumentType.Validating, AddressOf TxtInstrumentType_Validating
+    End Sub
+
+    Private Const mode As String = "0"
+    Private Const UserName As String = "0"
+    Private Const DBName As String = "0"
+    Private Const strInstrumentMaster As String = "SP_LDINSTRUMENTMASTER"
+    Private Const LDExchangeId As Object = Nothing
+    Private strRandomKey As String
+    Private ReadOnly Property mstrFirmNumber As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property mstrConfigPath As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Private ReadOnly Property mstrUserName As String
+        Get
+            Return gcUserPass
+        End Get
+    End Property
+    Private ReadOnly Property mstrPassWord As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ReadOnly Property StrConArr(ByVal pnIndex As Integer) As String
+        Get
+            Return gcDataString(pnIndex)
+        End Get
+    End Property
+
+    ' The pieces' display and fills under the names the others call them by.
+    Private Sub FillCombo(ByVal pcInstrument As String, ByVal pcActive As String)
+        FillDisplay(pcInstrument, pcActive)
+    End Sub
+    Private Sub DisplayData()
+        funInstrumentMasterDisplay()
+    End Sub
+    Private Sub DisplayData(ByVal pcInstrument As String, ByVal pcActive As String)
+        FillDisplay(pcInstrument, pcActive)
+    End Sub
+    Private Sub FillDisplay()
+        funInstrumentMasterDisplay()
+    End Sub
+    Private Sub dnFillDisplay_SelectChanged(ByVal pcInstrument As String, ByVal pcFirm As String)
+        fillFirm(pcInstrument, pcFirm)
+    End Sub
+    Private Sub FillGridDetails(ByVal pcInstrument As String, ByVal pcFirm As String)
+        fillFirm(pcInstrument, pcFirm)
+    End Sub
+    Private Sub LD_ADD()
+        AddInstrumentMaster()
+    End Sub
+    Private Sub LD_Save()
+        SaveEvent()
+    End Sub
+    Private Sub LD_Cancel()
+        CancelEvent()
+    End Sub
+    Private Sub LD_FillDetails()
+        Fillgrid()
+    End Sub
+    Private Sub LD_Delete()
+        Cleargrid()
+    End Sub
+    Private Sub CreateGridColumnMenus()
+        SetGridViewDefaults(grVwInstrumentDetails)
+    End Sub
+    Private Sub ManageHeader()
+        FillFirm()
+    End Sub
+    Private Sub clearData(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal frm As Object, ByVal pbClear As Boolean, ByVal a As Object, ByVal b As Object,
+                          ByVal c As Boolean, ByVal d As Boolean, ByVal e As Boolean)
+        grv.GridControl.DataSource = Nothing
+    End Sub
+    ' The user's right on the menu for the action (generalmodule.Checkrole, by the role's code).
+    Private Function AccessRights(ByVal pcAccess As String, ByVal pcMenuName As String) As Boolean
+        Return Checkrole(pcMenuName & pcAccess)
+    End Function
+    Private Sub ManageException(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Function ExecuteCommand(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcUser As String, ByVal pcPassword As String,
+                                    ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String
+        Return CRFn_Execute_SQL_Queries(pcProcName, paFields, gstrCCMGlobalSchemaName, pcDataString, False, pnCalledFrom)
+    End Function
+
+    Private NotInheritable Class GLOBALVAR
+        Public Const gstrUserID As String = "0"
+        Public Const gstrCenterID As String = ""
+        Public Shared ReadOnly Property gstrCompID As TORVEDOR.clsconnection
+            Get
+                Return gstrPartyCode
+            End Get
+        End Property
+        Public Shared ReadOnly Property gstrUserDomainNR As String()
+            Get
+                Return gcDataString
+            End Get
+        End Property
+        Public Shared Sub ShowErrorMessage(ByVal ex As Exception, ByVal frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+    End Class
+    Private NotInheritable Class SQLGridView
+        Public Shared Function GetAppSrvDataview(ByVal pcSql As String, ByVal poConnection As TORVEDOR.clsconnection, ByVal pcCenter As String, ByVal pcDataString As String,
+                                                 ByRef pcError As String, ByVal pcKsinSql As String) As DataTable
+            Return GetDataTable(pcSql, gcUserId, gcUserPass, pcDataString, pcError, pcKsinSql)
+        End Function
+    End Class
+    Private NotInheritable Class ObjConfi
+        Public Shared Function Fill(ByVal pcSql As String, ByVal pcUser As String, ByVal pcPassword As String, ByVal pcDataString As String,
+                                    ByRef pcError As String, ByVal pcKsinSql As String) As DataTable
+            Return GetDataTable(pcSql, pcUser, pcPassword, pcDataString, pcError, pcKsinSql)
+        End Function
+    End Class
+    Private NotInheritable Class clsMapByName
+        Public Shared Function FillDataTable(ByVal pcSql As String, ByVal pcKsinSql As String, ByVal pcType As String, ByVal pcDataString As String,
+                                             ByVal pnCalledFrom As Long, ByVal pcMode As String) As DataTable
+            Return GetDataTable(pcSql, pcKsinSql)
+        End Function
+    End Class
+    Private NotInheritable Class Db_Connection
+        Public Const CCMCommon As Integer = 0
+    End Class
+    Private NotInheritable Class NSE_Common
+        Public Const Conversion_Type As String = ""
+    End Class
+    ' The toolbar's buttons: LD_ToolBar names each by its caption, which ToolbarMasters_ItemClick compares.
+    Private NotInheritable Class ToolstripNameConstants
+        Public Const Add As String = "Add"
+        Public Const Edit As String = "Edit"
+        Public Const Delete As String = "Delete"
+        Public Const Save As String = "Save"
+        Public Const Search As String = "Find"
+        Public Const [Exit] As String = "Exit"
+        Public Const Cancel As String = "Cancel"
+        Public Const Print As String = "Print"
+        Public Const FillDetails As String = "FillDetails"
+        Public Const BrowseBtn As String = "Browse"
+        Public Const SearchBtn As String = "Find"
+    End Class
+    Private NotInheritable Class CommonFields
+        Public Const cLDInstrument As String = "INSTRUMENT_TYPES"
+        Public Const cLDexpDay As String = "EXPIRY_DAY"
+        Public Const cLDmasterflag As String = "CheckVal"
+    End Class
+    Private NotInheritable Class NSE_Fields
+        Public Const FIRM As String = "FIRM_NUMBER"
+        Public Const NAME As String = "FIRM_NAME"
+    End Class
+    Private NotInheritable Class LDConst
+        Public Const Master As Integer = 1
+        Public Const Browse As Integer = 5
+        Public Const cInstrumentMaster As String = "Instrument Master"
+    End Class
+    Private NotInheritable Class ModeConstants
+        Public NotInheritable Class Add
+            Public Const AddMode As String = "Add"
+        End Class
+        Public NotInheritable Class Edit
+            Public Const EditMode As String = "Edit"
+        End Class
+    End Class
+    Private NotInheritable Class ErrorConstants
+        Public Const InstrumentTypeError As String = "Instrument type should not be empty."
+        Public Const DuplicateInstrumentTypeError As String = "Instrument type already exists."
+    End Class
+    Private NotInheritable Class WarningConstants
+        Public Const ClosingPrompt As String = "Do you want to close the Instrument Master?"
+    End Class
+    Private NotInheritable Class QuestionTitleConstants
+        Public Const Question As String = "Instrument Master"
+    End Class
+    Private NotInheritable Class CommonFile
+        Public Const StrCallModeAdd As String = "I"
+        Public Const StrCallModeEdit As String = "U"
+        Public Const StrCallModeCancel As String = "C"
+        Public Const StrCallModeFillGrid As String = "IsDataLoaded"
+        Public Const strSearch As String = "Find"
+        Public Const strCloseMessage As String = "Do you want to save the changes?"
+        Public Const strWindowMsgCaption As String = "Instrument Master"
+        Public Const Ld_ParaModName As String = "00"
+        Public Const Ld_ParaOption As String = "C="
+        Public Const Ld_ParaSpCode As String = "CUSERACTION="
+    End Class
+End Class
+
+
+' The automated e-mail master's pieces call their start, client fill and save under other names (StartForm,
+' ClientVal, ccm33) and read the builders the form makes (ldMaster) as moMasterDetails; its records and clients
+' come from getLDAutomateEmail (the hidden string table).
+Partial Public Class FrmLdAutomateEmail
+    Private Const mcConType As String = "0"
+    Private Const gConType As String = "0"
+    Private Const gpc As String = ""
+    Private Const mcBlueBottleSplitVal As String = "~"
+    Private Const _pcOprType As String = "OPRTYPE"
+    Private Const _pcEmail As String = "EMAIL"
+    Private Const _pcClientCode As String = "MASTERNO"
+    Private Const CcmClassName As String = ""
+    Private Const CcmFunctionName As String = ""
+    Private ReadOnly Property CcmInterface As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private ReadOnly Property goCCMOperations As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property gobjNawadb As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private ReadOnly Property SysDateTime As String
+        Get
+            Return IO.Path.Combine(IO.Path.GetTempPath(), Now.ToString("yyyyMMddHHmmss") & ".txt")
+        End Get
+    End Property
+    Private ReadOnly Property mnuRpt As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
+    Private NotInheritable Class UserTypeConst
+        Public Const Marketing As String = "MK"
+        Public Const ITSupervisor As String = "IT"
+    End Class
+    Private NotInheritable Class FeeProcessingType
+        Public Const AddNew As String = "A"
+    End Class
+    Private Shadows NotInheritable Class ConnectionType
+        Public Const OraConnect As String = "D"
+    End Class
+
+    Private Sub InitializeForm()
+        moMasterDetails = ldMaster
+        StartForm()
+    End Sub
+    Private Function getLDAutomateEmail(ByVal poConnection As TORVEDOR.clsconnection, ByVal pnMode As Integer, ByVal pcCode As String, ByVal pcFirm As String, ByVal pcKsinSql As String) As String
+        Return moMasterDetails.getLDAutomateEmail(poConnection, pnMode, pcCode, pcFirm, pcKsinSql)
+    End Function
+    ' The client's report rows (the builder's query 4, by client code).
+    Private Function getClientDT(ByVal pcClientCode As String) As String
+        Return getLDAutomateEmail(goCCMOperations, 4, pcClientCode, "", mcConType)
+    End Function
+    Private Function Bind_LDAutomateEmail(ByVal pcSql As String, ByVal pcKsinSql As String) As DataTable
+        Return GetDataTable(pcSql, pcKsinSql)
+    End Function
+    Private Sub FillGridControl(ByVal pcClientCode As String)
+        ClientVal(pcClientCode)
+    End Sub
+    Private Function ClientCheck() As Boolean
+        Return PrimaryValidate()
+    End Function
+    Private Function CCMNullToStr(Of T)(ByVal value As Object) As Object
+        Return CheckForNull(Of T)(value)
+    End Function
+    Private Sub setBlankFormCtrl(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView)
+        grv.GridControl.DataSource = Nothing
+    End Sub
+    Private Sub RegisterFormClosing(Of CtrlInf_o)(ByVal pForm As Object)
+        ControlInfo.AssignControlInfo(Of CtrlInf_o)(pForm)
+    End Sub
+    Private Sub logErrorInDb(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    ' The save: the "~NAME%~value" fields handed to the procedure the first argument names.
+    Private Function CallRPC(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcClass As String, ByVal pcFunction As String,
+                             ByVal pcDataString As String, ByVal pnCalledFrom As Long) As Object
+        Return LD_ExecProcedure(pcProcName, paFields, gcUserId, gcUserPass, pcDataString, pnCalledFrom)
+    End Function
+    ' The grid's rows to an Excel file the user picks.
+    Private Sub ccm_SetExcel(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal frm As Form, ByVal pbA As Boolean, ByVal poB As Object, ByVal poC As Object,
+                             ByVal pbD As Boolean, ByVal pbE As Boolean, ByVal pbF As Boolean)
+        Using loDialog As New SaveFileDialog With {.Filter = "Excel (*.xls)|*.xls"}
+            If loDialog.ShowDialog(frm) = DialogResult.OK Then grv.ExportToXls(loDialog.FileName)
+        End Using
+    End Sub
 End Class
