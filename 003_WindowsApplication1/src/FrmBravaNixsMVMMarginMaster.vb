@@ -54,6 +54,7 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
         ' This call is required by the Windows Form Designer.
         WaitForm.Show()
         InitializeComponent()
+        JoinMVMMarginPieces()
 
         ' Add any initialization after the InitializeComponent() call.
 

@@ -1406,3 +1406,213 @@ Partial Public Class FrmLdAutomateEmail
         End Using
     End Sub
 End Class
+' The MVM margin master is another program's screen: its pieces read the toolbar, common functions, builders and
+' tooltip that the form makes under other names, and call its fills, display and toolbar jobs under other names; its
+' records, firms, exchanges and securities come from getBravaNixsMVMMarginMast and getALLFirmnumber (the hidden
+' string table).
+Partial Public Class FrmBravaNixsMVMMarginMaster
+    ' Joins the names the pieces read to the objects the form makes.
+    Private Sub JoinMVMMarginPieces()
+        objLDToolBar = cLdtoolBar
+        oLDCommon = cLdFunction
+        objLdmasterdetails = New clsLdmasterdetails
+        DLS = objLdmasterdetails
+        ctip = ccToolTip
+    End Sub
+
+    ' The builders, with the security-wise look-up CheckValidation asks them for by type.
+    Private Class clsLdmasterdetails
+        Inherits TORVEDOR.clsLdmasterdetails
+        Public Enum GetDataType
+            SecurityWise = 5
+        End Enum
+        Public Overloads Function getBravaNixsMVMMarginMast(ByVal pnType As GetDataType, Optional ByVal pcScripCode As String = "",
+                                                            Optional ByVal pcExchange As String = "", Optional ByVal pcFilter As String = "") As DataTable
+            Dim lcError As String = ""
+            Return LD_DataTable(getBravaNixsMVMMarginMast(gstrPartyCode, pnType, pcScripCode, pcExchange, pcFilter), gcUserId, gcUserPass, gcDataString(0), lcError)
+        End Function
+    End Class
+
+    Private ReadOnly Property LdDalderiaCmn As TORVEDOR.clsLdmasterdetails
+        Get
+            Return cBravaNixsMVMMarginDet
+        End Get
+    End Property
+    Private ReadOnly Property moLdToolBar As LDToolBar
+        Get
+            Return cLdtoolBar
+        End Get
+    End Property
+    Private ReadOnly Property moLDCommonFunction As LDcommonFunctions
+        Get
+            Return cLdFunction
+        End Get
+    End Property
+    Private ReadOnly Property moCCmtooltip As CCMToolTipCtrl
+        Get
+            Return ccToolTip
+        End Get
+    End Property
+    Private ReadOnly Property DomainCode As TORVEDOR.clsconnection
+        Get
+            Return gstrPartyCode
+        End Get
+    End Property
+    Private Const SessionIndex As String = "0"
+    Private ReadOnly Property SessionID As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Private ReadOnly Property ProgramID As String
+        Get
+            Return gcUserPass
+        End Get
+    End Property
+    Private ReadOnly Property ConnectionIndex As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Private flg_firmWiseMargin As String = ""
+    Private Const constYes As String = "Y"
+    ' The firms of the security list's filter, joined as the items of a quoted list.
+    Private Const COMMA_SEP As String = "','"
+    Private strFG_Number As String = ""
+    Private mCucat As String
+    Private dtFirm, dtSecurityType, dtDisplay, dtStartDate As DataTable
+    ' Closing from Exit: the form closes once its own flag is set.
+    Private WriteOnly Property mbClose As Boolean
+        Set(ByVal value As Boolean)
+            blnTabCloseFlag = value
+        End Set
+    End Property
+    ' The firm grid's tick and firm name columns.
+    Private ReadOnly Property colSelect1 As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return GridColumn1
+        End Get
+    End Property
+    Private ReadOnly Property colFirmname1 As DevExpress.XtraGrid.Columns.GridColumn
+        Get
+            Return GridColumn3
+        End Get
+    End Property
+
+    Private NotInheritable Class Common
+        Public NotInheritable Class DataAccess
+            Public Shared Function GetDataTable(ByVal pcSql As String, ByVal pcUser As String, ByVal pcPassword As String, ByVal pcDataString As String,
+                                                ByRef pcError As String, ByVal pcKsinSql As String) As DataTable
+                Return LD_DataTable(pcSql, pcUser, pcPassword, pcDataString, pcError)
+            End Function
+        End Class
+    End Class
+    Private NotInheritable Class modGeneral
+        Public Shared ReadOnly Property gLoginId As TORVEDOR.clsconnection
+            Get
+                Return gstrPartyCode
+            End Get
+        End Property
+        Public Const gSessionKey As String = "0"
+        Public Const gConnectionString As String = ""
+        Public Const gDbUser As String = ""
+        Public Shared ReadOnly gDbNames() As String = {""}
+        Public Shared Sub ShowError(ByVal ex As Exception, ByVal frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+        ' The user's right on the menu for the action (generalmodule.Checkrole, by the role's code).
+        Public Shared Function CheckRights(ByVal pcMenuName As String, ByVal pcAccess As String) As Boolean
+            Return Checkrole(pcMenuName & pcAccess)
+        End Function
+    End Class
+    Private NotInheritable Class CCommon
+        Public NotInheritable Class Regional
+            Public Shared ReadOnly Property ResourceManager As Global.System.Resources.ResourceManager
+                Get
+                    Return My.Resources.ResourceManager
+                End Get
+            End Property
+        End Class
+        Public Shared Function ShowMsg(ByVal pcMessage As String, Optional ByVal pcCaption As String = "ZENSATRO -MVM Margin Master",
+                                       Optional ByVal poButtons As MessageBoxButtons = MessageBoxButtons.OK) As DialogResult
+            Return DevExpress.XtraEditors.XtraMessageBox.Show(pcMessage, pcCaption, poButtons)
+        End Function
+    End Class
+
+    Private Sub GetException(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Function CStrED(ByVal poValue As Object) As String
+        Return CStr(poValue)
+    End Function
+    Private Function _ExecProcedure(ByVal pcName As String, ByVal paParams As ArrayList) As String
+        Return LD_ExecProcedure(pcName, paParams, gcUserId, gcUserPass, gcDataString(0), 1)
+    End Function
+
+    ' The pieces' fills, display and toolbar jobs under the names the others call them by.
+    Private Sub LoadExchangeList()
+        BindcmbExchange()
+    End Sub
+    Private Sub GetExchange()
+        BindcmbExchange()
+    End Sub
+    Private Sub LoadSecurityList()
+        getBindSecurityCode()
+    End Sub
+    Private Sub getSecurityCode()
+        getBindSecurityCode()
+    End Sub
+    Private Sub LoadFirmList()
+        getInitialData()
+    End Sub
+    Private Sub GetAllFirmNumber()
+        getInitialData()
+    End Sub
+    Private Sub ShowData(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal frm As Object, ByVal pbShow As Boolean, ByVal a As Object, ByVal b As Object,
+                         ByVal c As Boolean, ByVal d As Boolean, ByVal e As Boolean)
+        BindGridAllData()
+    End Sub
+    Private Sub ShowAllData()
+        BindFillDisplay()
+    End Sub
+    Private Sub RefreshData()
+        BindGridAllData()
+        BindFillDisplay()
+    End Sub
+    Private Sub RefreshRecords()
+        RefreshData()
+    End Sub
+    Private Sub FillFirmGrid(ByVal pcExchange As String, ByVal pcSecurity As String, ByVal pcFirm As String)
+        BindGetData(pcExchange, pcSecurity, pcFirm)
+    End Sub
+    Private Sub GetFirmNumberGrid(ByVal pcExchange As String, ByVal pcSecurity As String, ByVal pcFirm As String)
+        BindGetData(pcExchange, pcSecurity, pcFirm)
+    End Sub
+    Private Function IsSecurityCodeRow(ByVal row As DataRow) As Boolean
+        Return row("IDM_SECURITY_CODE").ToString() = leSecurityCode.Text
+    End Function
+    Private Function GetSecurityName(ByVal row As DataRow) As Object
+        Return row("IDM_SECURITY_NAME")
+    End Function
+    Private Sub AddRecord()
+        OnAdd()
+    End Sub
+    Private Sub EditRecord()
+        OnEdit()
+    End Sub
+    Private Sub SaveRecord()
+        OnSave()
+    End Sub
+    Private Sub ViewRecords()
+        OnBrowse()
+    End Sub
+    Private Sub ExportRecords()
+        Onexcel()
+    End Sub
+    Private Sub CloseForm()
+        OnClose()
+    End Sub
+    Private Sub exitform()
+        OnClose()
+    End Sub
+End Class

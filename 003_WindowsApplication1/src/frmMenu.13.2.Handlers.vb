@@ -172,13 +172,6 @@ Partial Public Class frmMenu
         MnuCDSLRejectioMaster.Enabled = False
     End Sub
 
-    Private Sub mnuDerivativesMVMMargin_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDerivativesMVMMargin.ItemClick
-        MainformDisplay()
-        FrmBravaNixsMVMMarginMaster.MdiParent = Me
-        FrmBravaNixsMVMMarginMaster.Show()
-        mnuDerivativesMVMMargin.Enabled = False
-    End Sub
-
     Private Sub mnuDirectClient_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDirectClient.ItemClick
         MainformDisplay()
         FrmLdDirectClientMaster.MdiParent = Me

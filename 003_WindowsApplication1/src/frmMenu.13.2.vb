@@ -148,4 +148,11 @@ Partial Public Class frmMenu
         mnuLdEmployerMaster.Enabled = False
     End Sub
 
+    Private Sub mnuDerivativesMVMMargin_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDerivativesMVMMargin.ItemClick
+        MainformDisplay()
+        FrmBravaNixsMVMMarginMaster.MdiParent = Me
+        FrmBravaNixsMVMMarginMaster.Show()
+        mnuDerivativesMVMMargin.Enabled = False
+    End Sub
+
 End Class

@@ -1137,6 +1137,7 @@ Namespace DevExpress.XtraLayout
     Public Class SimpleLabelItem
         Inherits BaseLayoutItem
         Public Property ImageToTextDistance As Integer
+        Public Property ShowInCustomizationForm As Boolean = True
     End Class
 
     ''' <summary>

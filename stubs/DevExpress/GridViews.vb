@@ -241,6 +241,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property ShowDateTimeGroupIntervalItems As Boolean = True
         Public Property ShowAddNewSummaryItem As DefaultBoolean
         Public Property ShowConditionalFormattingItem As Boolean
+        Public Property ShowGroupSummaryEditorItem As Boolean
     End Class
 
     Public Class OptionsPrint

@@ -42,6 +42,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuldsubgrpmaster", "frmLdSubgroupmaster")>
     <InlineData("mnuInstrumentMaster", "FrmLdInstrumentMaster")>
     <InlineData("mnuLDAutomateEmail", "FrmLdAutomateEmail")>
+    <InlineData("mnuDerivativesMVMMargin", "FrmBravaNixsMVMMarginMaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
