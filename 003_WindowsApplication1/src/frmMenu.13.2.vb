@@ -148,6 +148,13 @@ Partial Public Class frmMenu
         mnuLdEmployerMaster.Enabled = False
     End Sub
 
+    Private Sub mnuLDISINMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDISINMaster.ItemClick
+        MainformDisplay()
+        FrmLDISINMaster.MdiParent = Me
+        FrmLDISINMaster.Show()
+        mnuLDISINMaster.Enabled = False
+    End Sub
+
     Private Sub mnuDerivativesMVMMargin_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDerivativesMVMMargin.ItemClick
         MainformDisplay()
         FrmBravaNixsMVMMarginMaster.MdiParent = Me
