@@ -269,8 +269,8 @@ Public Class FrmCommonBrowse
         EnableDisable_Parent(True)
     End Sub
     Private Sub EnableDisable_Parent(ByVal pbEnable As Boolean)
-        ' A form named "FrmMenu" must be open. Otherwise fFrm is Nothing and the next line throws.
-        Dim fFrm As Form = My.Application.OpenForms("FrmMenu")
+        ' A form named "frmMenu" must be open. Otherwise fFrm is Nothing and the next line throws.
+        Dim fFrm As Form = My.Application.OpenForms("frmMenu")
 
         fFrm.Enabled = pbEnable
     End Sub

@@ -57,27 +57,6 @@ Namespace DevExpress.XtraEditors
             Appearance.Bind(Me)
         End Sub
 
-        ''' <summary>
-        ''' WinForms finds an open form by its name in any case (FormCollection's indexer compares OrdinalIgnoreCase);
-        ''' Mono's compares exactly, so the open forms are kept in a collection that looks them up as WinForms does.
-        ''' </summary>
-        Shared Sub New()
-            Dim forms = GetType(Application).GetField("forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
-            If forms IsNot Nothing Then forms.SetValue(Nothing, New OpenFormsByName(Application.OpenForms))
-        End Sub
-
-        Private NotInheritable Class OpenFormsByName
-            Inherits FormCollection
-            Public Sub New(open As FormCollection)
-                InnerList.AddRange(open)
-            End Sub
-            Default Public Overloads Overrides ReadOnly Property Item(name As String) As Form
-                Get
-                    Return InnerList.Cast(Of Form)().FirstOrDefault(Function(f) String.Equals(f.Name, name, StringComparison.OrdinalIgnoreCase))
-                End Get
-            End Property
-        End Class
-
         Private _loaded As Boolean
         ''' <summary>True until the form has loaded: while its designer's InitializeComponent and its Load handlers run.</summary>
         Protected ReadOnly Property IsInitializing As Boolean

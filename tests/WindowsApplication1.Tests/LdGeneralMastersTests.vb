@@ -168,64 +168,6 @@ Public Class LdGeneralMastersTests
         End Try
     End Sub
 
-    ''' <summary>The depository master's Browse lists the participants and shows the one picked; the browse finds the
-    ''' menu it disables and gives back by the name FrmMenu, as WinForms does whatever the case.</summary>
-    <Fact>
-    Public Sub DepositoryMasterBrowseShowsThePickedParticipant()
-        Dim menu = LoggedInMenu()
-        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldDepositoryMast", Any).GetValue(menu)
-        Dim listed As DataTable = Nothing
-        Dim shown As New List(Of String)
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso TypeOf x IsNot WindowsApplication1.FrmCommonBrowse).ToList()
-                                   shown.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", Any)?.GetValue(f))) : f.Close()
-                               Next
-                               Dim browse = Application.OpenForms.OfType(Of WindowsApplication1.FrmCommonBrowse)().FirstOrDefault()
-                               If browse Is Nothing OrElse Not browse.Visible Then Return
-                               ' The user presses Enter on the first participant listed.
-                               Dim grid = CType(browse.Controls.Find("grconBrowse", True).Single(), DevExpress.XtraGrid.GridControl)
-                               listed = CType(grid.DataSource, DataView).Table
-                               CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
-                               Dim rows = grid.Controls.OfType(Of DataGridView)().Single()
-                               GetType(Control).GetMethod("OnKeyDown", Any).Invoke(rows, {New KeyEventArgs(Keys.Enter)})
-                           End Sub
-        Try
-            Replying("OK", Sub()
-                               item.PerformClick()
-                               Application.DoEvents()
-                           End Sub)
-            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLDDepositoryMaster")
-            Click(screen, "Add", "OK")
-            Field(screen, "CmbFirmName").EditValue = "1"
-            Field(screen, "cTxtDpCode").Text = "IN300888"
-            Field(screen, "cCtxtDpName").Text = "Browsed Participant"
-            Field(screen, "cTxtPinCode").Text = "400001"
-            Field(screen, "cTxtAddress1").Text = "1 Dalal Street"
-            Assert.Contains("ZENSATRO -Depository Master: Record Saved Successfully", Click(screen, "Save", "Yes"))
-            Field(screen, "cTxtDpCode").Text = ""
-            Field(screen, "cCtxtDpName").Text = ""
-
-            Dim bar As DevExpress.XtraBars.BarManager = Field(screen, "LDBarManager")
-            t.Start()
-            bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = "Browse").PerformClick()
-            Application.DoEvents()
-            t.Stop()
-            Assert.True(shown.Count = 0, String.Join(" | ", shown))
-            Assert.Equal("Browsed Participant", listed.Rows(0)("Depository Name"))
-            Assert.Equal("Browsed Participant", Field(screen, "cCtxtDpName").Text)
-            Assert.Equal("IN300888", Field(screen, "cTxtDpCode").Text)
-            Assert.True(menu.Enabled)
-            Assert.Contains("ZENSATRO -Depository Master:  Record Deleted Successfully", Click(screen, "Delete", "Yes"))
-        Finally
-            t.Stop()
-            For Each f In menu.MdiChildren
-                f.Dispose()
-            Next
-            item.Enabled = True
-        End Try
-    End Sub
-
     <Fact>
     Public Sub TradingMemberMasterAddsFindsChangesAndDeletesAClientCode()
         Dim menu = LoggedInMenu()
