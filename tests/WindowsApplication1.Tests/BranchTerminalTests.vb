@@ -463,6 +463,10 @@ Public Class BranchTerminalTests
         Dim cells As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
+                               ' A message the export shows on the way (the letterhead's logo file) is closed as a user closes it.
+                               For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                   m.Close()
+                               Next
                                Dim sheet = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "FrmSpreadSheet" AndAlso f.Visible)
                                If sheet Is Nothing Then Return
                                Dim cellsOf = CType(sheet.GetType().GetProperty("SpreadsheetCtrl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(sheet), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
