@@ -464,7 +464,7 @@ Public Class BranchTerminalTests
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                ' A message the export shows on the way (the letterhead's logo file) is closed as a user closes it.
-                               For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                               For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.GetType().Name <> "FrmSpreadSheet").ToList()
                                    m.Close()
                                Next
                                Dim sheet = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "FrmSpreadSheet" AndAlso f.Visible)
