@@ -39,6 +39,7 @@ Public Class AdminUtilitiesTests
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   If LoginTests.StoppingThumbnails(f) Then Continue For
                                    ' Mono's message box draws its text, which it holds in msgbox_text.
                                    Dim name = AllControls(f).OfType(Of ComboBox)().FirstOrDefault()
                                    If file IsNot Nothing AndAlso name IsNot Nothing Then

@@ -41,7 +41,7 @@ Public Class LoginTests
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal Then shown.Add(f.Text) : f.Close()
+                                   If f.Modal AndAlso Not StoppingThumbnails(f) Then shown.Add(f.Text) : f.Close()
                                Next
                            End Sub
         t.Start()
@@ -51,6 +51,26 @@ Public Class LoginTests
             t.Stop()
         End Try
         Return shown
+    End Function
+
+    ''' <summary>
+    ''' Mono's file window makes its pictures' thumbnails on a thread that hands each to the window and holds a lock
+    ''' meanwhile; Open and Save wait for that lock, so a click while a thumbnail is handed on waits forever. Tells the
+    ''' thread to stop and gives True the first time: the caller clicks on its next tick, when the window has taken it.
+    ''' </summary>
+    Friend Shared Function StoppingThumbnails(dialog As Control) As Boolean
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        For Each c As Control In dialog.Controls
+            If c.GetType().Name = "MWFFileView" Then
+                Dim creator = c.GetType().GetField("thumbCreator", flags).GetValue(c)
+                Dim stopped = creator?.GetType().GetField("stopped", flags)
+                If creator Is Nothing OrElse CBool(stopped.GetValue(creator)) Then Return False
+                stopped.SetValue(creator, True)
+                Return True
+            End If
+            If StoppingThumbnails(c) Then Return True
+        Next
+        Return False
     End Function
 
     Private Shared Function Global_(name As String) As Object

@@ -37,6 +37,7 @@ Public Class OtherMastersTests
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                   If LoginTests.StoppingThumbnails(f) Then Continue For
                                    Dim text = f.GetType().GetField("msgbox_text", Any)
                                    If text IsNot Nothing Then
                                        shown.Add(CStr(text.GetValue(f)))
