@@ -109,17 +109,21 @@ Public Class LdBrokerageTests
         Dim names = Function() Enumerable.Range(0, grid.RowCount).Select(Function(i) CStr(grid.GetRowCellValue(i, "CSUBBROKERNAME"))).ToList()
         Try
             For Each added In {("701", "NORTHDESK"), ("702", "SOUTHDESK")}
-                Click(manager, "Add")
-                code.Text = added.Item1
-                name.Text = added.Item2
+                LoginTests.Answering(Sub()
+                                         Click(manager, "Add")
+                                         code.Text = added.Item1
+                                         name.Text = added.Item2
+                                     End Sub)
                 Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, AnsweringYes(Sub() Click(manager, "Save")))
             Next
             Assert.Contains("NORTHDESK", names())
             Assert.Contains("SOUTHDESK", names())
 
-            Click(manager, "Edit")
-            code.Text = "701"
-            name.Text = "NORTH DESK"
+            LoginTests.Answering(Sub()
+                                     Click(manager, "Edit")
+                                     code.Text = "701"
+                                     name.Text = "NORTH DESK"
+                                 End Sub)
             Assert.Equal({"Do You Want To Save", "Master Name Contains Junk Characters"}, AnsweringYes(Sub() Click(manager, "Save")))
             name.Text = "NORTHDESKTWO"
             AnsweringYes(Sub() Click(manager, "Save"))
@@ -130,8 +134,10 @@ Public Class LdBrokerageTests
             AnsweringYes(Sub() Click(manager, "Delete"))
             Assert.DoesNotContain("SOUTHDESK", names())
         Finally
-            screen.Dispose()
-            menu.Dispose()
+            LoginTests.Answering(Sub()
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
         End Try
     End Sub
 
@@ -166,8 +172,10 @@ Public Class LdBrokerageTests
                          End Sub)
             Assert.Equal("DEVICE ONE", Scalar("SELECT cbrokname FROM zensatro.tbldefinebroker WHERE cbrokcode = 'DB1'"))
         Finally
-            screen.Dispose()
-            menu.Dispose()
+            LoginTests.Answering(Sub()
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
         End Try
     End Sub
 
@@ -182,7 +190,7 @@ Public Class LdBrokerageTests
                              End Sub)
         Dim manager = Field(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
         Try
-            Click(manager, "Add")
+            LoginTests.Answering(Sub() Click(manager, "Add"))
             Assert.Equal({"Please Enter Product Code"}, AnsweringYes(Sub() Click(manager, "Save")))
             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductCode").Text = "GOLD1"
             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductName").Text = "GOLD PLAN"
@@ -200,7 +208,7 @@ Public Class LdBrokerageTests
             Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblproductplatform WHERE cproductcode = 'GOLD1' AND nselect = 1"))
             ' The navigator shows the saved scheme again; Edit changes its name.
             Assert.Equal("GOLD1", Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductCode").Text)
-            Click(manager, "Edit")
+            LoginTests.Answering(Sub() Click(manager, "Edit"))
             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtProductName").Text = "GOLD PLAN TWO"
             Assert.Contains("Record Updated Successfully", AnsweringYes(Sub() Click(manager, "Save")))
             Assert.Equal("GOLD PLAN TWO", Scalar("SELECT cproductname FROM zensatro.tblproductscheme WHERE cproductcode = 'GOLD1'"))
@@ -208,14 +216,47 @@ Public Class LdBrokerageTests
             Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Click(manager, "Delete")))
             Assert.Null(Scalar("SELECT cproductname FROM zensatro.tblproductscheme WHERE cproductcode = 'GOLD1'"))
         Finally
-            screen.Dispose()
-            menu.Dispose()
+            LoginTests.Answering(Sub()
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
         End Try
     End Sub
 
     <Fact>
     Public Sub CarryForwardBrokerageIsAddedForTwoFirmsModifiedAndDeleted()
         LogIn()
+        CarryForwardAddedModifiedAndDeleted()
+    End Sub
+
+    ''' <summary>
+    ''' On a Branch login (through the service's host, started as BranchLoginTests starts it) the carry forward brokerage
+    ''' saves, modifies and deletes its code through the service, which runs its procedure with the arguments the client hands it.
+    ''' </summary>
+    <Fact>
+    Public Sub CarryForwardBrokerageIsSavedThroughTheServiceOnABranchLogin()
+        Dim loginType = Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
+        Using host = BranchLoginTests.StartedHost()
+            Try
+                Using login As New WindowsApplication1.frmLogin()
+                    Dim ok As Boolean
+                    LoginTests.Answering(Sub()
+                                             ok = login.OnLoginLoad()
+                                             loginType.SetValue(Nothing, 1)
+                                             ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                         End Sub)
+                    Assert.True(ok)
+                End Using
+                CarryForwardAddedModifiedAndDeleted()
+            Finally
+                loginType.SetValue(Nothing, 0)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Opens the carry forward brokerage from its menu item, adds a code with a slab for two firms, modifies and deletes it.</summary>
+    Private Shared Sub CarryForwardAddedModifiedAndDeleted()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
         LoginTests.Answering(Sub()
@@ -252,8 +293,10 @@ Public Class LdBrokerageTests
             Assert.Contains("Record Deleted Successfully", shown)
             Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblcarryfwdbrokmaster WHERE cbrokcode = 'CF1'"))
         Finally
-            screen.Dispose()
-            menu.Dispose()
+            LoginTests.Answering(Sub()
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
         End Try
     End Sub
     <Fact>
@@ -271,14 +314,14 @@ Public Class LdBrokerageTests
             Dim acop = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtACOPcharges")
             Dim jobbing = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldjobbingbrokerage")
             Try
-                Click(manager, "Add")
-                Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtSchemeCode").Text = "SCH1"
-                desc.Text = "RETAIL SCHEME"
                 Dim firm = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirm")
-                firm.Focus()
-                firm.EditValue = "1"
                 ' Leaving the firm fills the grids: a row for each book group of its exchange and product.
                 AnsweringYes(Sub()
+                                 Click(manager, "Add")
+                                 Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtSchemeCode").Text = "SCH1"
+                                 desc.Text = "RETAIL SCHEME"
+                                 firm.Focus()
+                                 firm.EditValue = "1"
                                  acop.Focus()
                                  Application.DoEvents()
                              End Sub)
@@ -296,8 +339,10 @@ Public Class LdBrokerageTests
                 Assert.Equal("RETAIL SCHEME", desc.Text)
                 Assert.Equal("JOB01", CStr(jobbing.GetRowCellValue(0, "CJOBBINGBROKCODE")).Trim())
 
-                Click(manager, "Edit")
-                acop.Text = "25"
+                LoginTests.Answering(Sub()
+                                         Click(manager, "Edit")
+                                         acop.Text = "25"
+                                     End Sub)
                 jobbing.SetRowCellValue(1, "CJOBBINGBROKCODE", "JOB01")
                 Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, AnsweringYes(Sub() Click(manager, "Save")))
                 Assert.Equal(25D, Scalar("SELECT nacopcharges FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH1'"))
@@ -307,8 +352,10 @@ Public Class LdBrokerageTests
                 Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH1'"))
                 Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH1'"))
             Finally
-                screen.Dispose()
-                menu.Dispose()
+                LoginTests.Answering(Sub()
+                                         screen.Dispose()
+                                         menu.Dispose()
+                                     End Sub)
             End Try
         End Using
     End Sub
@@ -345,8 +392,10 @@ Public Class LdBrokerageTests
                 Assert.Equal({"1 Records Updated, 1 Records Failed"}, AnsweringYes(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdTransmittold").PerformClick()))
                 Assert.Equal("JOB01", Scalar("SELECT string_agg(brokcode, ',') FROM ldbo.clientjob WHERE code = 'CL01' AND dvalidupto = DATE '2999-12-31'"))
             Finally
-                screen.Dispose()
-                menu.Dispose()
+                LoginTests.Answering(Sub()
+                                         screen.Dispose()
+                                         menu.Dispose()
+                                     End Sub)
             End Try
         End Using
     End Sub
