@@ -71,6 +71,15 @@ Namespace DevExpress.XtraEditors
             _loaded = True
         End Sub
 
+        ''' <summary>The designer's closing PerformLayout: a screen's constructor reads its own and its controls' names before Load.</summary>
+        Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            If Not _loaded Then
+                If Name Is Nothing Then Name = ""
+                NameUnnamedControls(Controls)
+            End If
+            MyBase.OnLayout(e)
+        End Sub
+
         ''' <summary>
         ''' Mono's Form validates every child as it closes; WinForms validates the active control only, so a screen
         ''' whose other editors hold a saved code or nothing still closes from its Exit.

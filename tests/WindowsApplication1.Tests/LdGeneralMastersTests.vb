@@ -43,6 +43,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuInstrumentMaster", "FrmLdInstrumentMaster")>
     <InlineData("mnuLDAutomateEmail", "FrmLdAutomateEmail")>
     <InlineData("mnuDerivativesMVMMargin", "FrmBravaNixsMVMMarginMaster")>
+    <InlineData("mnulddealer", "frmLDDealermaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
