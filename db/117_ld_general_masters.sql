@@ -192,3 +192,34 @@ BEGIN
   oresult := zensatro.save_ld_party('analyst', icfirmnumber, icanalystcode, icanalystname, icanalystaddress1, icanalystaddress2,
     icanalystaddress3, icanalystcity, inanalystpincode, icanalyststate, icanalystcountry, icuact);
 END $$;
+
+-- Zonal master (frmLDZonalmaster): add ("I": the code in each firm of the "~"-joined list), change ("U") or delete ("D")
+-- a zone of ldbo.tblzonalmaster (db/120), whose codes the employee master offers. A refusal is Oracle's user error.
+CREATE PROCEDURE zensatro.sp_ldzonalmaster(OUT oresult varchar, IN icfirmnumber varchar, IN icfinancialyear varchar, IN iczonalcode varchar,
+  IN iczonalname varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms varchar[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '');
+  n integer;
+BEGIN
+  IF cardinality(firms) = 0 AND icuact <> 'U' THEN oresult := 'ORA-20001: Select a firm.'; RETURN; END IF;
+  IF icuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM ldbo.tblzonalmaster WHERE czocode = iczonalcode AND cfirmnumber = ANY (firms)) THEN
+      oresult := 'ORA-20001: Zonal Code ' || iczonalcode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO ldbo.tblzonalmaster (czocode, czoname, cfirmnumber, caddress1, caddress2, caddress3)
+      SELECT iczonalcode, iczonalname, f, icaddress1, icaddress2, icaddress3 FROM unnest(firms) f;
+    oresult := '99~Saved Successfully.';
+  ELSIF icuact = 'U' THEN
+    UPDATE ldbo.tblzonalmaster SET czoname = iczonalname, caddress1 = icaddress1, caddress2 = icaddress2, caddress3 = icaddress3
+      WHERE czocode = iczonalcode;
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN 'ORA-20001: Zonal Code ' || iczonalcode || ' does not exist.' ELSE '99~Updated Successfully.' END;
+  ELSIF icuact = 'D' THEN
+    DELETE FROM ldbo.tblzonalmaster WHERE czocode = iczonalcode AND cfirmnumber = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN 'ORA-20001: Zonal Code ' || iczonalcode || ' does not exist in the selected firms.' ELSE '99~Deleted Successfully.' END;
+  ELSE
+    oresult := 'ORA-20001: Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;

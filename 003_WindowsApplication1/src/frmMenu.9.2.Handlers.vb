@@ -92,11 +92,4 @@ Partial Public Class frmMenu
         mnuCDSLCharges.Enabled = False
     End Sub
 
-    Private Sub mnuldzonal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldzonal.ItemClick
-        MainformDisplay()
-        frmLDZonalmaster.MdiParent = Me
-        frmLDZonalmaster.Show()
-        mnuldzonal.Enabled = False
-    End Sub
-
 End Class

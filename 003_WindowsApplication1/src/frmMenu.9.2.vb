@@ -388,4 +388,11 @@ Partial Public Class frmMenu
         mnulddealer.Enabled = False
     End Sub
 
+    Private Sub mnuldzonal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldzonal.ItemClick
+        MainformDisplay()
+        frmLDZonalmaster.MdiParent = Me
+        frmLDZonalmaster.Show()
+        mnuldzonal.Enabled = False
+    End Sub
+
 End Class

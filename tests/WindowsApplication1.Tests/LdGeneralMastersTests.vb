@@ -44,6 +44,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuLDAutomateEmail", "FrmLdAutomateEmail")>
     <InlineData("mnuDerivativesMVMMargin", "FrmBravaNixsMVMMarginMaster")>
     <InlineData("mnulddealer", "frmLDDealermaster")>
+    <InlineData("mnuldzonal", "frmLDZonalmaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
@@ -235,6 +236,49 @@ Public Class LdGeneralMastersTests
             Field(screen, "ctxtAdd1").Text = "1 Park Road"
             Field(screen, "ntxtPincode").Text = "400001"
             Assert.Contains(Click(screen, "Save", "Yes"), Function(m) m.EndsWith(kind & " Master: Saved Successfully."))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+    <Fact>
+    Public Sub ZonalMasterAddsFindsChangesAndDeletesAZone()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldzonal", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLDZonalmaster")
+
+            ' Add for both firms; an empty name first gets the screen's own message.
+            Click(screen, "Add", "OK")
+            Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+            Field(screen, "ctxtZonalCode").Text = "SOUTH"
+            Field(screen, "ctxtAdd1").Text = "1 Mount Road"
+            Assert.Contains("ZENSATRO - Ld Zonal Master: Zonal Name cannot be blank.", Click(screen, "Save", "Yes"))
+            Field(screen, "ctxtZonalName").Text = "Southern Zone"
+            Assert.Contains("ZENSATRO - Ld Zonal Master: Saved Successfully.", Click(screen, "Save", "Yes"))
+            Dim grid = Rows(Field(screen, "grConAllData"))
+            Assert.Equal(2, grid.Select("Code = 'SOUTH'").Length)
+
+            ' Find it again in the screen's grid: focusing its row shows it and ticks its firm.
+            Dim row = grid.Rows.IndexOf(grid.Select("Code = 'SOUTH' AND FirmNumber = '2'").Single())
+            Replying("OK", Sub() Field(screen, "grVWAllData").FocusedRowHandle = row)
+            Assert.Equal("Southern Zone", Field(screen, "ctxtZonalName").Text)
+            Assert.Equal("2", CStr(Field(screen, "chkCboEditFirmNo").EditValue))
+
+            Click(screen, "Edit", "OK")
+            Field(screen, "ctxtZonalName").Text = "South Zone"
+            Assert.Contains("ZENSATRO - Ld Zonal Master: Updated Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Equal(2, Rows(Field(screen, "grConAllData")).Select("Code = 'SOUTH' AND Name = 'South Zone'").Length)
+
+            ' Delete it from the firms its firm grid ticks (both).
+            Assert.Contains("ZENSATRO - Ld Zonal Master: Deleted Successfully.", Click(screen, "Delete", "Yes"))
+            Assert.Empty(Rows(Field(screen, "grConAllData")).Select("Code = 'SOUTH'"))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
