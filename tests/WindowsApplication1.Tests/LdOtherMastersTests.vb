@@ -506,29 +506,14 @@ Public Class LdOtherMastersTests
     End Sub
 
     ''' <summary>A Branch login (the service's host started as BranchLoginTests starts it) lists the opening balance's
-    ''' accounts through the service: the screen's query goes to the host, which runs it on the database.</summary>
+    ''' accounts through the service (the screen's query goes to the host, which runs it on the database), and the
+    ''' commodity master saves and deletes an item through the service's procedure call.</summary>
     <Fact>
-    Public Sub BranchLoginListsTheOpeningBalanceAccountsThroughTheService()
-        Dim program = GetType(WindowsApplication1.frmLogin).Assembly
-        Dim lcExe As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
-        Dim loStart As New Diagnostics.ProcessStartInfo("mono", """" & lcExe & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(lcExe)}
-        loStart.EnvironmentVariables("MONO_IOMAP") = "all"
-        Dim loginType = program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
-        Dim lcOut As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput\")
-        IO.Directory.CreateDirectory(lcOut)
-        GetType(WindowsApplication1.Utility).GetField("XMLDirectory").SetValue(Nothing, lcOut)
-        Using loHost = Diagnostics.Process.Start(loStart)
+    Public Sub BranchLoginListsAndSavesThroughTheService()
+        Dim loginType = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
+        Using loHost = BranchLoginTests.StartedHost()
             Dim menu As WindowsApplication1.frmMenu = Nothing
             Try
-                For i = 1 To 60
-                    Try
-                        Using loProbe As New Net.Sockets.TcpClient("127.0.0.1", 8733)
-                            Exit For
-                        End Using
-                    Catch ex As Net.Sockets.SocketException
-                        Threading.Thread.Sleep(500)
-                    End Try
-                Next
                 Using login As New WindowsApplication1.frmLogin()
                     Dim ok As Boolean
                     LoginTests.Answering(Sub()
@@ -547,6 +532,16 @@ Public Class LdOtherMastersTests
                 Dim shown = Answering(Sub() CType(Member(screen, "BtnRefresh1"), DevExpress.XtraEditors.SimpleButton).PerformClick(), "OK")
                 Dim rows = CType(Member(screen, "grConOpeningBalance"), DevExpress.XtraGrid.GridControl).DataSource
                 Assert.True(rows IsNot Nothing AndAlso CType(rows, DataTable).Rows.Cast(Of DataRow)().Any(Function(r) CStr(r("Account Name")) = "TERMINAL ONE"), String.Join(" | ", shown))
+
+                screen = Open(menu, "mnuCommoditymaster", Nothing)
+                Toolbar(screen, "brMainMenu", "Add")
+                Member(screen, "leExchange").EditValue = "MCX"
+                Member(screen, "ctxtCommodityitem").Text = "copper"
+                shown = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+                Assert.True(1L = CLng(Scalar("select count(*) from tblcommodityitem where ccommodityitem = 'COPPER'")), String.Join(" | ", shown))
+                Toolbar(screen, "brMainMenu", "Browse", "COPPER")
+                shown = Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
+                Assert.True(0L = CLng(Scalar("select count(*) from tblcommodityitem where ccommodityitem = 'COPPER'")), String.Join(" | ", shown))
             Finally
                 If menu IsNot Nothing Then CloseAll(menu) : menu.Close()
                 loginType.SetValue(Nothing, 0)
