@@ -219,7 +219,7 @@ INSERT INTO zensatro.tblamlmaster VALUES ('1', 1, 2026, 100000, 1000000, 50000, 
 CREATE TABLE IF NOT EXISTS zensatro.branch (branchcode varchar(20), branchname varchar(100));
 INSERT INTO zensatro.branch VALUES ('HO', 'HEAD OFFICE');
 CREATE TABLE IF NOT EXISTS zensatro.tblopenbal (
-    cfirmnumber varchar(10), caccountcode varchar(20), cexchcode varchar(10), cbranch varchar(20), nproductcode numeric,
+    cfirmnumber varchar(10), caccountcode varchar(20), cexchcode char(10), cbranch varchar(20), nproductcode numeric,
     nsubproductcode numeric, nopening numeric(18, 2), cdebitcredit varchar(10)
 );
 
@@ -302,3 +302,44 @@ END $$;
 -- ISIN Master: the L&D firms it lists for its firm box and grid (the query builder's getALLFirmnumber reads them).
 CREATE TABLE IF NOT EXISTS zensatro.ldprdmast (acprcode varchar(10), acprname varchar(100), active varchar(1), accgroupcode varchar(20), clientcode varchar(20));
 INSERT INTO zensatro.ldprdmast (acprcode, acprname, active) VALUES ('1', 'CCM SECURITIES LTD', 'Y');
+
+-- Sp_OpeningBalMaster (the opening balance's Save): its files, sent into the database's import folder (the folder the
+-- screen names, D:\ldoutput, is the back office's name for it), hold per account firm|own code|exchange|branch|
+-- balance|Debit/Credit|product|year|sub-product| and end with 99|EOF. The balances replace those of the firm, exchange
+-- and branch; the ledger files, sent only when debits and credits agree, post each balance to the back office's
+-- ledger (firm|own code|date|reference|sub-product+1|D/C|debit|credit|1|branch|family|exchange|sub code|group|
+-- FU|product|sub-product|) with its narration (firm|own code|date|reference|sub-product+1|narration|...).
+CREATE TABLE IF NOT EXISTS ldbo.fledger (firmnumber varchar(10), oowncode varchar(20), vdate varchar(20), vno varchar(40),
+    crdr varchar(1), ndebit numeric(18, 2), ncredit numeric(18, 2), branch varchar(20), exchange varchar(10),
+    nproductcode numeric, nsubproductcode numeric, narration varchar(200));
+CREATE OR REPLACE PROCEDURE zensatro.sp_openingbalmaster(OUT oresult varchar, IN icfirmnum varchar, IN icopbalfile varchar,
+    IN icledgerfile varchar, IN icfaleddescrfile varchar, IN icexchange varchar, IN icbranch varchar, IN icfiledirectory varchar)
+LANGUAGE plpgsql AS $$
+DECLARE lcfolder varchar := (SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'); f text[];
+BEGIN
+  DELETE FROM zensatro.tblopenbal WHERE cfirmnumber = icfirmnum AND cexchcode = icexchange AND cbranch = icbranch;
+  FOR f IN SELECT string_to_array(array_to_string(l, ','), '|') FROM zensatro.read_import_file(lcfolder, icopbalfile) AS l LOOP
+    CONTINUE WHEN f[1] = '99';
+    INSERT INTO zensatro.tblopenbal VALUES (f[1], f[2], f[3], f[4], nullif(f[7], '')::numeric, nullif(f[9], '')::numeric,
+      f[5]::numeric, f[6]);
+  END LOOP;
+  IF coalesce(icledgerfile, '') <> '' THEN
+    DELETE FROM ldbo.fledger WHERE firmnumber = icfirmnum AND exchange = icexchange AND branch = icbranch AND vno LIKE 'OPNG%';
+    FOR f IN SELECT string_to_array(array_to_string(l, ','), '|') FROM zensatro.read_import_file(lcfolder, icledgerfile) AS l LOOP
+      CONTINUE WHEN f[1] = '99';
+      INSERT INTO ldbo.fledger VALUES (f[1], f[2], f[3], f[4], f[6], f[7]::numeric, f[8]::numeric, f[10], f[12],
+        nullif(f[16], '')::numeric, nullif(f[17], '')::numeric);
+    END LOOP;
+    FOR f IN SELECT string_to_array(array_to_string(l, ','), '|') FROM zensatro.read_import_file(lcfolder, icfaleddescrfile) AS l LOOP
+      CONTINUE WHEN f[1] = '99';
+      UPDATE ldbo.fledger SET narration = f[6] WHERE firmnumber = f[1] AND oowncode = f[2] AND vno = f[4];
+    END LOOP;
+  END IF;
+  oresult := '99Opening Balance Saved';
+END $$;
+
+-- The back office's file host (tblfirmbehaviour over the L&D link): the screens that send a file to the L&D side
+-- (CCMFileTransfer) put it there by FTP, on the FTP server of the import folder (db/121); the opening balance's
+-- query of it asks for no row (1=2) and copies its files to the L&D share (gcLDoutput) instead.
+CREATE TABLE IF NOT EXISTS ldbo.tblfirmbehaviour (chostname varchar(100), cloginuser varchar(50), cloginpassword varchar(50), nportnumber numeric);
+INSERT INTO ldbo.tblfirmbehaviour VALUES ('127.0.0.1', 'ccm', 'ccm', 2121);

@@ -109,7 +109,10 @@ Public Class LdOtherMastersTests
         Dim g = program.GetType("WindowsApplication1.generalmodule")
         Dim err As String = ""
         Dim args As Object() = {sql, g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), err}
-        Dim table As DataTable = program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, args)
+        Dim table As DataTable = Nothing
+        ' A query the database refuses shows the program's error box, which is closed (the table then has no row).
+        Dim shown = Answering(Sub() table = program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, args))
+        Assert.True(table IsNot Nothing AndAlso table.Rows.Count > 0, String.Join(" | ", shown))
         Return table.Rows(0)(0)
     End Function
 
@@ -454,6 +457,34 @@ Public Class LdOtherMastersTests
             Dim names = CType(rows, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Account Name"))).ToList()
             Assert.Contains("HDFC BANK CURRENT ACCOUNT", names)
             Assert.Contains("TERMINAL ONE", names)
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    ''' <summary>The opening balance's Save writes the firm's balances (and, when debits and credits agree, its ledger
+    ''' files) and hands their names to Sp_OpeningBalMaster, which keeps the balances.</summary>
+    <Fact>
+    Public Sub OpeningBalanceSavesAFirmsBalances()
+        Dim menu = LoggedInMenu()
+        Try
+            ' The L&D share the screen copies its files to (the login reads it from the environment) is here the
+            ' database's import folder.
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcLDoutput").SetValue(Nothing, "/tmp/ccm/utl_file")
+            Dim screen = Open(menu, "mnuOpeningBalance", Nothing)
+            Member(screen, "ChkcmbFirm").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "NSE"
+            Member(screen, "LeBranch").EditValue = "HO"
+            Answering(Sub() CType(Member(screen, "BtnRefresh1"), DevExpress.XtraEditors.SimpleButton).PerformClick(), "OK")
+            Dim rows = CType(CType(Member(screen, "grConOpeningBalance"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            rows.Rows(0)("OpeningBalance") = 1500D
+            rows.Rows(0)("DrCr") = "Debit "
+            rows.Rows(1)("OpeningBalance") = 1500D
+            rows.Rows(1)("DrCr") = "Credit"
+            Dim saved = Answering(Sub() CType(Member(screen, "BtnSave"), DevExpress.XtraEditors.SimpleButton).PerformClick(), "OK")
+            Assert.True(2L = CLng(Scalar("select count(*) from tblopenbal where cfirmnumber = '1' and cexchcode = 'NSE' and cbranch = 'HO' and nopening = 1500")), String.Join(" | ", saved))
+            Assert.Equal(1L, CLng(Scalar("select count(*) from ldbo.fledger where firmnumber = '1' and exchange = 'NSE' and crdr = 'D' and ndebit = 1500 and narration = 'TO OPENING BALANCE B/F'")))
+            Assert.Contains(saved, Function(m) m.EndsWith("Opening Balance Saved"))
         Finally
             CloseAll(menu)
         End Try
