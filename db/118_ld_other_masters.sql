@@ -341,5 +341,52 @@ END $$;
 -- The back office's file host (tblfirmbehaviour over the L&D link): the screens that send a file to the L&D side
 -- (CCMFileTransfer) put it there by FTP, on the FTP server of the import folder (db/121); the opening balance's
 -- query of it asks for no row (1=2) and copies its files to the L&D share (gcLDoutput) instead.
-CREATE TABLE IF NOT EXISTS ldbo.tblfirmbehaviour (chostname varchar(100), cloginuser varchar(50), cloginpassword varchar(50), nportnumber numeric);
-INSERT INTO ldbo.tblfirmbehaviour VALUES ('127.0.0.1', 'ccm', 'ccm', 2121);
+CREATE TABLE IF NOT EXISTS zensatro.tblfirmbehaviour (chostname varchar(100), cloginuser varchar(50), cloginpassword varchar(50), nportnumber numeric);
+INSERT INTO zensatro.tblfirmbehaviour VALUES ('127.0.0.1', 'ccm', 'ccm', 2121);
+-- Its query compares the trimmed port (text) with 0, which Oracle does as numbers.
+CREATE OR REPLACE FUNCTION zensatro.text_ne_integer(a text, b integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS $$ SELECT a::numeric <> b $$;
+CREATE OPERATOR zensatro.<> (LEFTARG = text, RIGHTARG = integer, FUNCTION = zensatro.text_ne_integer);
+
+-- sp_LdFiiCiXls (the FII/IC XLS field master's Save and Delete): the file the screen sent by FTP into the import folder
+-- holds one line per selection: selection~order~caption~prefix~suffix~format~excel column~retrieve field~4 default
+-- buy/sell texts~13 headers~13 footers~exchange prefixes~exchange suffixes (both absent when no exchange is listed)~
+-- group field~file type~trade-wise~group-by total~file naming~vertical contract~separator~e-mail~subject~exchange
+-- output~buy/sell sheets~show header~. The layout of the client, segment and format number is replaced for each firm
+-- (icfirmnumber joins them by ~); D removes it.
+CREATE OR REPLACE FUNCTION zensatro.fii_numeric(v text) RETURNS numeric LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN btrim(v) ~ '^-?[0-9]+(\.[0-9]+)?$' THEN btrim(v)::numeric END $$;
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldfiicixls(OUT oresult varchar, IN icfirmnumber varchar, IN icfinancialyear varchar,
+    IN icclientcode varchar, IN icsegment varchar, IN informatnumber numeric, IN icemailbody varchar, IN icimportfile varchar,
+    IN icuact varchar)
+LANGUAGE plpgsql AS $$
+DECLARE lcfirm varchar; f text[]; n integer; lbfirst boolean;
+BEGIN
+  FOREACH lcfirm IN ARRAY string_to_array(icfirmnumber, '~') LOOP
+    CONTINUE WHEN btrim(lcfirm) = '';
+    DELETE FROM zensatro.tblfiixls WHERE cfirmnumber = lcfirm AND cclientcode = icclientcode AND csegment = icsegment AND nformatnumber = informatnumber;
+    DELETE FROM zensatro.tblfiixlshead WHERE cfirmnumber = lcfirm AND cclientcode = icclientcode AND csegment = icsegment AND nformatnumber = informatnumber;
+    CONTINUE WHEN icuact = 'D';
+    lbfirst := true;
+    FOR f IN SELECT string_to_array(array_to_string(l, ','), '~') FROM zensatro.read_import_file((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), icimportfile) AS l LOOP
+      n := array_length(f, 1);
+      CONTINUE WHEN n < 51;
+      INSERT INTO zensatro.tblfiixls VALUES (lcfirm, icclientcode, icsegment, f[1], zensatro.fii_numeric(f[2]), f[3], f[4], f[5], f[6], f[8], f[n - 12], informatnumber, zensatro.fii_numeric(f[7]));
+      IF lbfirst THEN
+        INSERT INTO zensatro.tblfiixlshead VALUES (lcfirm, icclientcode, icsegment, f[9], f[10], f[11], f[12],
+          f[13], f[14], f[15], f[16], f[17], f[18], f[19], f[20], f[21], f[22], f[23], f[24], f[25],
+          f[26], f[27], f[28], f[29], f[30], f[31], f[32], f[33], f[34], f[35], f[36], f[37], f[38],
+          CASE WHEN n - 13 >= 39 THEN f[39] END, CASE WHEN n - 13 >= 40 THEN f[40] END, NULL, NULL, NULL, NULL, informatnumber,
+          f[n - 11], f[n - 10], f[n - 9], f[n - 7], f[n - 6], f[n - 8], f[n - 5], f[n - 4], icemailbody,
+          zensatro.fii_numeric(f[n - 3]), zensatro.fii_numeric(f[n - 2]), zensatro.fii_numeric(f[n - 1]));
+        lbfirst := false;
+      END IF;
+    END LOOP;
+  END LOOP;
+  oresult := '99' || CASE icuact WHEN 'D' THEN 'Record Deleted Successfully' WHEN 'U' THEN 'Record Updated Successfully' ELSE 'Record Saved Successfully' END;
+END $$;
+-- The selections a layout's fields are picked from, with the columns they retrieve in each segment.
+INSERT INTO zensatro.tblfiilookup VALUES ('Trade Date', 'tradedate', 'tradedate', 'tradedate', 'tradedate'),
+  ('Scrip Name', 'scripname', 'scripname', 'scripname', 'scripname'), ('Quantity', 'sum(qty)', 'scripname', 'sum(qty)', 'scripname');
+-- A client's layout, which the screen shows on opening (its selection grid takes its columns from the first layout).
+INSERT INTO zensatro.tblfiixls VALUES ('1', 'C001', 'Cash Segment', 'Scrip Name', 1, 'SCRIP', '', '', '', 'scripname', 'scripname', 1, 1);
+INSERT INTO zensatro.tblfiixlshead (cfirmnumber, cclientcode, csegment, nformatnumber, cfiletype) VALUES ('1', 'C001', 'Cash Segment', 1, 'XLS');

@@ -490,6 +490,37 @@ Public Class LdOtherMastersTests
         End Try
     End Sub
 
+    ''' <summary>The FII/IC XLS field master adds a client's layout of two selections for a firm: its Save sends the
+    ''' layout's file by FTP to the back office's host and hands it to sp_LdFiiCiXls, which keeps its fields.</summary>
+    <Fact>
+    Public Sub FiiIcXlsFieldMasterSavesAClientsLayout()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim menu = LoggedInMenu()
+            Try
+                Dim screen = Open(menu, "mnuLdFiiIcXlsFieldMaster", Nothing)
+                Dim bar As DevExpress.XtraBars.BarManager = Member(Member(screen, "mnuBarAutomate"), "brMainMenu")
+                Toolbar(bar, "Add")
+                Member(screen, "chkCboEditFirmNo").EditValue = "1"
+                Member(screen, "ctxtClientCode").Text = "CL01"
+                Member(screen, "cboEditSegment").Text = "Cash Segment"
+                Dim rows = CType(Member(screen, "beAddRemRow"), DevExpress.XtraEditors.ButtonEdit)
+                For Each selection In {"Trade Date", "Quantity"}
+                    Member(screen, "leSelection").EditValue = selection
+                    Member(screen, "ctxtCaptionHeader").Text = selection.ToUpper()
+                    Answering(Sub() rows.PerformClick(rows.Properties.Buttons(0)), "Yes")
+                Next
+                Dim saved = Toolbar(bar, "Save", "Yes", "OK")
+                Assert.True(2L = CLng(Scalar("select count(*) from tblfiixls where cfirmnumber = '1' and cclientcode = 'CL01' and csegment = 'Cash Segment' and cheadervalue in ('TRADE DATE', 'QUANTITY')")), String.Join(" | ", saved))
+                Assert.Equal("sum(qty)", CStr(Scalar("select cretrivefield from tblfiixls where cfieldname = 'Quantity'")))
+                Assert.Equal(1L, CLng(Scalar("select count(*) from tblfiixlshead where cfirmnumber = '1' and cclientcode = 'CL01'")))
+                Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
+                Assert.True(0L = CLng(Scalar("select count(*) from tblfiixls where cclientcode = 'CL01'")) AndAlso 1L = CLng(Scalar("select count(*) from tblfiixls")), String.Join(" | ", deleted))
+            Finally
+                CloseAll(menu)
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub EmployerMasterAddsAnEmployerForAFirm()
         Dim menu = LoggedInMenu()
