@@ -390,3 +390,26 @@ INSERT INTO zensatro.tblfiilookup VALUES ('Trade Date', 'tradedate', 'tradedate'
 -- A client's layout, which the screen shows on opening (its selection grid takes its columns from the first layout).
 INSERT INTO zensatro.tblfiixls VALUES ('1', 'C001', 'Cash Segment', 'Scrip Name', 1, 'SCRIP', '', '', '', 'scripname', 'scripname', 1, 1);
 INSERT INTO zensatro.tblfiixlshead (cfirmnumber, cclientcode, csegment, nformatnumber, cfiletype) VALUES ('1', 'C001', 'Cash Segment', 1, 'XLS');
+
+-- Prospective Client Master: each firm's prospective clients (Pclimast, as the L&D query builder's
+-- getLDProspectiveClientMaster reads it); Delete lets a prospect go (deactive 1).
+CREATE TABLE IF NOT EXISTS zensatro.pclimast (assl_firm varchar(10), client_code varchar(20), client_name varchar(100),
+    recdate date DEFAULT current_date, deactive numeric DEFAULT 0);
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldprospectiveclient(OUT oresult varchar, IN icuact varchar, IN icfirm varchar,
+    IN icclientcode varchar, IN icclientname varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.pclimast WHERE assl_firm = icfirm AND client_code = icclientcode AND deactive = 0) THEN
+      oresult := '01Client Code already exists for this Firm';
+      RETURN;
+    END IF;
+    INSERT INTO zensatro.pclimast (assl_firm, client_code, client_name) VALUES (icfirm, icclientcode, icclientname);
+    oresult := '99Prospective Client Saved';
+  ELSIF icuact = 'D' THEN
+    UPDATE zensatro.pclimast SET deactive = 1 WHERE assl_firm = icfirm AND client_code = icclientcode;
+    oresult := '99Prospective Client Deleted';
+  ELSE
+    oresult := '01Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;

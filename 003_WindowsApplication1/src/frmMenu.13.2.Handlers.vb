@@ -319,11 +319,4 @@ Partial Public Class frmMenu
         mnuSlipBookDetails.Enabled = False
     End Sub
 
-    Private Sub mnuProspectiveClientMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuProspectiveClientMast.ItemClick
-        MainformDisplay()
-        FrmLDProspectiveClientMaster.MdiParent = Me
-        FrmLDProspectiveClientMaster.Show()
-        mnuProspectiveClientMast.Enabled = False
-    End Sub
-
 End Class

@@ -134,6 +134,13 @@ Partial Public Class frmMenu
         mnuLdInvestorGroup.Enabled = False
     End Sub
 
+    Private Sub mnuProspectiveClientMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuProspectiveClientMast.ItemClick
+        MainformDisplay()
+        FrmLDProspectiveClientMaster.MdiParent = Me
+        FrmLDProspectiveClientMaster.Show()
+        mnuProspectiveClientMast.Enabled = False
+    End Sub
+
     Private Sub mnuInstrumentMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstrumentMaster.ItemClick
         MainformDisplay()
         FrmLdInstrumentMaster.MdiParent = Me

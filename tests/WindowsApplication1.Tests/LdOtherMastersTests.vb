@@ -122,7 +122,7 @@ Public Class LdOtherMastersTests
             f.Dispose()
         Next
         For Each item In {"mnuLdCategoryMaster", "mnuLdChequeBookMaster", "mnuCommoditymaster", "mnuLDcustodianmast", "mnuldPrefixNumbermast",
-                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup", "mnuLdEmployerMaster", "mnuLDISINMaster"}
+                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup", "mnuLdEmployerMaster", "mnuLDISINMaster", "mnuProspectiveClientMast"}
             CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
         Next
     End Sub
@@ -437,6 +437,29 @@ Public Class LdOtherMastersTests
 
             Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
             Assert.Equal(0L, CLng(Scalar("select count(*) from access_detail_mast where deleted = 'No'")))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProspectiveClientMasterAddsAndDeletesAFirmsProspect()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Open(menu, "mnuProspectiveClientMast", shown)
+            Assert.True(screen.GetType().Name = "FrmLDProspectiveClientMaster" AndAlso shown.Count = 0, String.Join(" | ", shown))
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "leFirm").EditValue = "1"
+            Member(screen, "ctxtClientCode").Text = "P001"
+            Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Client Name cannot be left blank"))
+            Member(screen, "ctxtClientName").Text = "RAVI MEHTA"
+            Dim saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from pclimast where assl_firm = '1' and client_code = 'P001' and client_name = 'RAVI MEHTA' and deactive = 0")), String.Join(" | ", saved))
+            Assert.Equal("P001", Member(screen, "ctxtClientCode").Text)
+
+            Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
+            Assert.Equal(0L, CLng(Scalar("select count(*) from pclimast where deactive = 0")))
         Finally
             CloseAll(menu)
         End Try
