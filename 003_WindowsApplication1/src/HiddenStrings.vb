@@ -151,3 +151,15 @@ End Namespace
 Public NotInheritable Class StringTable
     Inherits Global.StringTable
 End Class
+
+Namespace Global
+    ''' <summary>The message file: message n is the string at offset n of the hidden table.</summary>
+    Public NotInheritable Class MessageFile
+        Public Class Message
+            Public Description As String
+        End Class
+        Public Shared Function GetMessage(ByVal n As Integer) As Message
+            Return New Message With {.Description = StringTable.GetString(n)}
+        End Function
+    End Class
+End Namespace

@@ -199,17 +199,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoState.Enabled = False
     End Sub
 
-    Private Sub mnucompparameter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucompparameter.ItemClick
-        ' This mirrors mnCompany_ItemClick: the same group of items is disabled, with the
-        ' parameter screen in place of the company screen.
-        Me.mnCompany.Enabled = False
-        Me.mnumandatory.Enabled = False
-        Me.mnuResetDisplay.Enabled = False
-        frmParameter.MdiParent = Me
-        frmParameter.Show()
-        Me.mnucompparameter.Enabled = False
-    End Sub
-
 
     Private Sub mnuBank_ItemClick(ByVal sender As System.Object,
                                   ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBank.ItemClick

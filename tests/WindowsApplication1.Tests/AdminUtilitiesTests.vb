@@ -248,6 +248,26 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
+    Public Sub CompanyParameterShowsTheParametersOfTheDatabaseAndClosesWhenConfirmed()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmParameter)(menu, "mnucompparameter")
+            Assert.Equal("2026", screen.Controls.Find("ntxtFromYear", True)(0).Text)
+            Assert.Equal("2027", screen.Controls.Find("ntxtToYear", True)(0).Text)
+            Assert.Equal("ftp://127.0.0.1/", screen.Controls.Find("ctxthostname", True)(0).Text)
+            Assert.Equal("2121", screen.Controls.Find("ntxtportnumber", True)(0).Text)
+            Assert.False(CType(Member(menu, "mnucompparameter"), DevExpress.XtraBars.BarItem).Enabled)
+            Assert.Equal({"Are you sure you want to Cancel?"}, AnsweringYes(Sub() CType(screen.Controls.Find("cmdExit", True)(0), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            Assert.True(screen.IsDisposed)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DomainNameIsAddedFoundAgainAndDeleted()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
