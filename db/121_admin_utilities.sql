@@ -480,3 +480,29 @@ ALTER TABLE zensatro.tblparameter
     ADD COLUMN IF NOT EXISTS verification_flag_module varchar(4000),
     ADD COLUMN IF NOT EXISTS welcome_screen varchar(4000);
 UPDATE zensatro.tblparameter SET csecuritydisclaimer = COALESCE(csecuritydisclaimer, ''), cbackofficensdl = COALESCE(cbackofficensdl, 'N');
+ALTER TABLE zensatro.tblparameter ADD COLUMN IF NOT EXISTS ndays numeric;
+
+-- Dishonor Entry Export (frmDishonorEntry): the clients' schemes and their bank cheques with their status (the
+-- schemes' return schemes and brokerage slabs are db/116's); one refundable cheque of client 1 (db/129's C0001),
+-- whose scheme returns to one with a BSE delivery and an NSE jobbing slab of firm 1.
+CREATE TABLE zensatro.tblstockspecific (ncommonclientnumber numeric, cschemecode varchar(20));
+CREATE TABLE zensatro.tblutispecificbank (ncommonclientnumber numeric, cchequenumber varchar(20), crecieptno varchar(20),
+    cdescription varchar(200), cchequestatus varchar(40), creversalbrokflag varchar(1) DEFAULT 'N');
+INSERT INTO zensatro.tblstockspecific (ncommonclientnumber, cschemecode) VALUES (1, 'SCH1');
+INSERT INTO zensatro.tblbrokscheme (cschemecode, cfirmnumber, crevertcschemecode) VALUES ('SCH1', '1', 'SCH0');
+INSERT INTO zensatro.tblutispecificbank (ncommonclientnumber, cchequenumber, crecieptno, cdescription, cchequestatus, creversalbrokflag)
+VALUES (1, '123456', 'R0001', 'REFUND', 'Cheque Refundable', 'N');
+INSERT INTO zensatro.tblbrokschemedel (cschemecode, cfirmnumber, cdeliverybrokcode, cexchcode, cgroupcode, nprouctcode)
+VALUES ('SCH0', '1', 'DB01', 'BSE', 'NM', 0);
+INSERT INTO zensatro.tblbrokschemejob (cschemecode, cfirmnumber, cjobbingbrokcode, cexchcode, cgroupcode, nprouctcode)
+VALUES ('SCH0', '1', 'JB01', 'NSE', 'NW', 0);
+
+-- sp_updateChequeStatus: after the export, the cheques of the option (their status) that were not yet reversed are
+-- marked reversed, so they leave the list.
+CREATE PROCEDURE zensatro.sp_updatechequestatus(OUT oresult varchar, icoption varchar, icfirmnumber varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+BEGIN
+  UPDATE zensatro.tblutispecificbank SET creversalbrokflag = 'Y'
+  WHERE cchequestatus = icoption AND creversalbrokflag = 'N';
+  oresult := '99Cheque Status Updated Successfully';
+END $$;

@@ -712,6 +712,37 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
+    Public Sub DishonorEntryListsTheRefundableChequesExportsTheirBrokerageAndMarksThemReversed()
+        Dim folder = Path.Combine(Path.GetTempPath(), "dishonour-export")
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Directory.CreateDirectory(folder)
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmDishonorEntry)(menu, "mnuDishonorExport")
+            CType(Member(screen, "lefirm"), DevExpress.XtraEditors.LookUpEdit).EditValue = "1"
+            CType(Member(screen, "leOption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Cheque Refundable"
+            Dim refresh = CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton)
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Dim rows = CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows
+            Assert.Equal({"C0001"}, rows.Cast(Of DataRow).Select(Function(r) CStr(r("CLIENT_CODE"))))
+            ' The delivery and the jobbing file keep the names the export gives them, in the folder the dialog opens.
+            CType(Member(screen, "SaveFileDialog1"), SaveFileDialog).InitialDirectory = folder
+            Assert.Equal({"Do You Want To Generate the File", "Cheque Status Updated Successfully"}, AnsweringYes(Sub() CType(Member(screen, "cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick(), folder))
+            Dim day = Now.Date.ToString("dd/MM/yyyy")
+            Assert.Equal({",DB01,BSE,NM," & day & ",0,Y~123456,"}, File.ReadAllLines(Directory.GetFiles(folder, "ChequeRefundable_BrokReduDeli*.Csv").Single()))
+            Assert.Equal({",JB01,NSE,NW," & day & ",0,Y~123456,"}, File.ReadAllLines(Directory.GetFiles(folder, "ChequeRefundable_BrokReduJob*.Csv").Single()))
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Assert.Empty(CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SendSmsSavesTheMessagesOfItsTypes()
         Using ftp As New FtpReceiver()
             Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
