@@ -20,11 +20,16 @@ Public Class AdminUtilitiesTests
         Return t.GetField(name, Hidden).GetValue(target)
     End Function
 
-    ''' <summary>Logs the user in (HO) through frmLogin's own code and opens a new frmMenu for it.</summary>
-    Private Shared Function LoggedInMenu(user As String, password As String) As WindowsApplication1.frmMenu
+    ''' <summary>Logs the user in (HO, or Branch through the service as frmMenu's relogin sets gLoginType) through
+    ''' frmLogin's own code and opens a new frmMenu for it.</summary>
+    Private Shared Function LoggedInMenu(user As String, password As String, Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            Dim shown = LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, user, password) AndAlso login.AfterConnectValidate())
+            Dim shown = LoginTests.Answering(Sub()
+                                                 ok = login.OnLoginLoad()
+                                                 GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
+                                                 ok = ok AndAlso login.OnConnect(False, user, password) AndAlso login.AfterConnectValidate()
+                                             End Sub)
             Assert.True(ok, String.Join(" | ", shown))
         End Using
         Dim menu As New WindowsApplication1.frmMenu()
@@ -267,10 +272,16 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub DomainNameIsAddedFoundAgainAndDeleted()
-        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+    ''' <summary>The e-mail domain screen adds, refuses again and deletes a domain, after an HO login and after a Branch
+    ''' login, whose data calls go through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub DomainNameIsAddedFoundAgainAndDeleted(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu As WindowsApplication1.frmMenu = Nothing
         Try
+            menu = LoggedInMenu("CCMADMIN", "Ccm12345", branch)
             Dim domain = Open(Of WindowsApplication1.FrmDomainName)(menu, "mnuDomainname")
             Dim box = CType(Member(domain, "ctxtDomainname"), Control)
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
@@ -283,10 +294,14 @@ Public Class AdminUtilitiesTests
             box.Text = "h21.example.com"
             Assert.Contains("Records deleted Successfully", AnsweringYes(Sub() Toolbar(domain, "Delete")))
         Finally
-            For Each f In menu.MdiChildren
-                f.Dispose()
-            Next
-            menu.Dispose()
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            If menu IsNot Nothing Then
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End If
+            If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
         End Try
     End Sub
 
