@@ -140,7 +140,10 @@ Partial Public Class frmParameter
         GetCompanyDetails()
     End Sub
 
-    ''' <summary>The JV branches of the company's JV details (cjvdetails).</summary>
+    ''' <summary>
+    ''' The JV branches of the company's JV details: their request is one of the group's that no file gives, and the
+    ''' load stops before it, at the company's branches (index 2).
+    ''' </summary>
     Private Sub LoadJVBranchTree(ByVal pdtCompany As DataTable)
     End Sub
 End Class
