@@ -186,13 +186,6 @@ Partial Public Class frmMenu
         mnuDirectClient.Enabled = False
     End Sub
 
-    Private Sub mnuInstrumentMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstrumentMaster.ItemClick
-        MainformDisplay()
-        FrmLdInstrumentMaster.MdiParent = Me
-        FrmLdInstrumentMaster.Show()
-        mnuInstrumentMaster.Enabled = False
-    End Sub
-
     Private Sub mnuCDSLPromotersMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLPromotersMast.ItemClick
         MainformDisplay()
         Dim objCDSLPromotersDefMasters As New frmCDSLPromotersDefMasters(New DpDetail(Depository.CDSL))
@@ -312,25 +305,11 @@ Partial Public Class frmMenu
         mnuldNbfcPoaslipmast.Enabled = False
     End Sub
 
-    Private Sub mnuLDISINMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDISINMaster.ItemClick
-        MainformDisplay()
-        FrmLDISINMaster.MdiParent = Me
-        FrmLDISINMaster.Show()
-        mnuLDISINMaster.Enabled = False
-    End Sub
-
     Private Sub mnuLdPoaCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdPoaCategoryMaster.ItemClick
         MainformDisplay()
         FrmLdPOACategory.MdiParent = Me
         FrmLdPOACategory.Show()
         mnuLdPoaCategoryMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuLdEmployerMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdEmployerMaster.ItemClick
-        MainformDisplay()
-        FrmLDEmployerMaster.MdiParent = Me
-        FrmLDEmployerMaster.Show()
-        mnuLdEmployerMaster.Enabled = False
     End Sub
 
     Private Sub mnuLDPledgeeMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDPledgeeMast.ItemClick

@@ -134,4 +134,25 @@ Partial Public Class frmMenu
         mnuLdInvestorGroup.Enabled = False
     End Sub
 
+    Private Sub mnuInstrumentMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstrumentMaster.ItemClick
+        MainformDisplay()
+        FrmLdInstrumentMaster.MdiParent = Me
+        FrmLdInstrumentMaster.Show()
+        mnuInstrumentMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuLdEmployerMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdEmployerMaster.ItemClick
+        MainformDisplay()
+        FrmLDEmployerMaster.MdiParent = Me
+        FrmLDEmployerMaster.Show()
+        mnuLdEmployerMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuLDISINMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDISINMaster.ItemClick
+        MainformDisplay()
+        FrmLDISINMaster.MdiParent = Me
+        FrmLDISINMaster.Show()
+        mnuLDISINMaster.Enabled = False
+    End Sub
+
 End Class

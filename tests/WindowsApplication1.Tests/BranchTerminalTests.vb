@@ -93,6 +93,54 @@ Public Class BranchTerminalTests
     <InlineData("mnuctclbranchcode", "ctxtctclbranch", "BRGROUP2", "grvwCtclBranch")>
     Public Sub CodeForTheTickedFirmIsSavedListedAndDeleted(item As String, box As String, code As String, list As String)
         LogIn()
+        SavedListedAndDeleted(item, box, code, list)
+    End Sub
+
+    ''' <summary>
+    ''' On a Branch login (through the service's host, started as BranchLoginTests starts it) the IP master saves, lists
+    ''' and deletes an address, and the CIP score branch master a branch's scores: the service runs the screens' procedures
+    ''' with the arguments the client hands it and commits on their "99" and "97".
+    ''' </summary>
+    <Fact>
+    Public Sub IpAddressAndCipScoresAreSavedAndDeletedOnABranchLogin()
+        Dim exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
+        Dim start As New Diagnostics.ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(exe)}
+        start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim loginType = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
+        Dim output = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput\")
+        IO.Directory.CreateDirectory(output)
+        GetType(WindowsApplication1.Utility).GetField("XMLDirectory").SetValue(Nothing, output)
+        Using host = Diagnostics.Process.Start(start)
+            Try
+                For i = 1 To 60
+                    Try
+                        Using probe As New Net.Sockets.TcpClient("127.0.0.1", 8733)
+                            Exit For
+                        End Using
+                    Catch ex As Net.Sockets.SocketException
+                        Threading.Thread.Sleep(500)
+                    End Try
+                Next
+                Using login As New WindowsApplication1.frmLogin()
+                    Dim ok As Boolean
+                    LoginTests.Answering(Sub()
+                                             ok = login.OnLoginLoad()
+                                             loginType.SetValue(Nothing, 1)
+                                             ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                         End Sub)
+                    Assert.True(ok)
+                End Using
+                SavedListedAndDeleted("mnuIpMaster", "ctxtIpAddress", "10.0.0.3", "grvwIPMaster")
+                CipScoresSavedModifiedAndDeleted()
+            Finally
+                loginType.SetValue(Nothing, 0)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Opens the screen from its menu item, saves the code for the first firm, finds it in the list and deletes it.</summary>
+    Private Shared Sub SavedListedAndDeleted(item As String, box As String, code As String, list As String)
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
         Dim listed As New List(Of String), afterDelete As New List(Of String)
@@ -124,12 +172,13 @@ Public Class BranchTerminalTests
         Assert.True(shown.Where(Function(m) m.EndsWith("Record Deleted Successfully")).Count() = 1, String.Join(vbLf, shown))
     End Sub
 
-    ''' <summary>The branch CTCL limit master: the shown limit is modified and saved for its ticked firm.</summary>
+    ''' <summary>The branch CTCL limit master: the shown limit is modified and saved for its ticked firm, then deleted (and gone
+    ''' when the screen is opened again).</summary>
     <Fact>
-    Public Sub BranchCtclLimitIsModified()
+    Public Sub BranchCtclLimitIsModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim debit As Object = Nothing
+        Dim debit As Object = Nothing, left As Integer = -1
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnubranchctclmaster")
@@ -138,11 +187,20 @@ Public Class BranchTerminalTests
                                      Toolbar(screen, "Save")
                                      Dim limits = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwbranchctcllimit")
                                      debit = limits.GetRowCellValue(0, limits.Columns(3))
+                                     Toolbar(screen, "Delete")
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                     menu = New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnubranchctclmaster")
+                                     left = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwbranchctcllimit").RowCount
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Updated Successfully")), String.Join(vbLf, shown))
         Assert.Equal(250000D, CDec(debit))
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Deleted Successfully")), String.Join(vbLf, shown))
+        Assert.Equal(0, left)
     End Sub
 
     ''' <summary>The IP master's own message when the address is left empty.</summary>
@@ -161,11 +219,16 @@ Public Class BranchTerminalTests
         Assert.Contains("ZENSATRO - Ld Ctcl IP Master::IP Address can not be left balnk", shown)
     End Sub
 
-    ''' <summary>The CIP score branch master saves the scores that move a branch's clients, and lists them when opened again.</summary>
+    ''' <summary>The CIP score branch master saves the scores that move a branch's clients, adds a score to them and lists them, then
+    ''' deletes them.</summary>
     <Fact>
-    Public Sub CipScoresOfABranchAreSaved()
+    Public Sub CipScoresOfABranchAreSavedModifiedAndDeleted()
         LogIn()
-        Dim listed As New List(Of String)
+        CipScoresSavedModifiedAndDeleted()
+    End Sub
+
+    Private Shared Sub CipScoresSavedModifiedAndDeleted()
+        Dim listed As New List(Of String), afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      Dim menu As New WindowsApplication1.frmMenu()
                                      menu.Show()
@@ -176,28 +239,34 @@ Public Class BranchTerminalTests
                                      Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leDestBranchType").EditValue = "HO"
                                      Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkscore3").Checked = True
                                      Toolbar(screen, "Save")
-                                     screen.Dispose()
-                                     menu.Dispose()
-                                     menu = New WindowsApplication1.frmMenu()
-                                     menu.Show()
-                                     screen = OpenFromMenu(menu, "mnuCIPScoreBranchMaster")
+                                     Toolbar(screen, "Edit")
+                                     Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkscore4").Checked = True
+                                     Toolbar(screen, "Save")
                                      Dim rows = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
                                      For r = 0 To rows.RowCount - 1
-                                         listed.Add(rows.GetRowCellValue(r, "CBRANCHCODE") & "/" & rows.GetRowCellValue(r, "CSCORE3"))
+                                         listed.Add(rows.GetRowCellValue(r, "CBRANCHCODE") & "/" & rows.GetRowCellValue(r, "CSCORE3") & rows.GetRowCellValue(r, "CSCORE4"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To rows.RowCount - 1
+                                         afterDelete.Add(CStr(rows.GetRowCellValue(r, "CBRANCHCODE")))
                                      Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
-        Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
-        Assert.Contains("HO/Y", listed)
+        Assert.True(shown.Any(Function(m) m.EndsWith("::Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.True(shown.Any(Function(m) m.EndsWith("::Record Updated Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("HO/YY", listed)
+        Assert.Contains("Master Details Deleted Successfully", String.Join(vbLf, shown))
+        Assert.DoesNotContain("HO", afterDelete)
     End Sub
 
-    ''' <summary>The back office terminal master saves a new terminal's codes for the chosen firm and lists it.</summary>
+    ''' <summary>The back office terminal master saves a new terminal's codes for the chosen firm and lists it, changes its
+    ''' include/exclude code, and deletes it from all firms.</summary>
     <Fact>
-    Public Sub BackOfficeTerminalIsSavedAndListed()
+    Public Sub BackOfficeTerminalIsSavedListedModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim terminals As New List(Of String)
+        Dim terminals As New List(Of String), modified As String = "", afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnuLdBackOfficeTerminal")
@@ -215,19 +284,33 @@ Public Class BranchTerminalTests
                                      For r = 0 To grid.RowCount - 1
                                          terminals.Add(CStr(grid.GetRowCellValue(r, "Terminal Code")))
                                      Next
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "cTxtIncludeExcludeCode").Text = "INC02"
+                                     Toolbar(screen, "Save")
+                                     For r = 0 To grid.RowCount - 1
+                                         If CStr(grid.GetRowCellValue(r, "Terminal Code")) = "T0002" Then modified = CStr(grid.GetRowCellValue(r, "Code"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To grid.RowCount - 1
+                                         afterDelete.Add(CStr(grid.GetRowCellValue(r, "Terminal Code")))
+                                     Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("T0002", terminals)
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Updated Successfully")), String.Join(vbLf, shown))
+        Assert.Equal("INC02", modified.Trim())
+        Assert.DoesNotContain("T0002", afterDelete)
     End Sub
 
-    ''' <summary>The CTCL terminal master activates a new CTCL id for the chosen firm, with its terminal, approved person and allotment details, and lists it when opened again.</summary>
+    ''' <summary>The CTCL terminal master activates a new CTCL id for the chosen firm, with its terminal, approved person and allotment details,
+    ''' and lists it when opened again; the shown id's contact person is changed for the ticked firm, and the id deleted from all firms.</summary>
     <Fact>
-    Public Sub CtclTerminalIsActivatedAndListed()
+    Public Sub CtclTerminalIsActivatedListedModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim ids As New List(Of String)
+        Dim ids As New List(Of String), shownId As String = "", modified As String = "", afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
@@ -260,19 +343,42 @@ Public Class BranchTerminalTests
                                      For r = 0 To grid.RowCount - 1
                                          ids.Add(CStr(grid.GetRowCellValue(r, "CTCL ID No")))
                                      Next
+                                     shownId = Field(Of Control)(screen, "cTxtODCtclNo").Text.Trim()
+                                     Toolbar(screen, "Edit")
+                                     ' The city list loads when its box is first made, after the record is shown, so the user picks the city again.
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "LeCity").EditValue = "MUMBAI"
+                                     Field(Of Control)(screen, "cTxtContactPerson").Text = "NEW CONTACT"
+                                     Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwFirm").SetRowCellValue(0, "Select", 1)
+                                     Toolbar(screen, "Save")
+                                     ' The saved record is shown again as the database holds it.
+                                     modified = Field(Of Control)(screen, "cTxtContactPerson").Text
+                                     Toolbar(screen, "Delete")
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                     menu = New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
+                                     grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCTCLTerminal")
+                                     For r = 0 To grid.RowCount - 1
+                                         afterDelete.Add(CStr(grid.GetRowCellValue(r, "CTCL ID No")))
+                                     Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("100000000000002", ids)
+        Assert.Equal("NEW CONTACT", modified.Trim())
+        Assert.Contains("Record Deleted Successfully", String.Join(vbLf, shown))
+        Assert.DoesNotContain(shownId, afterDelete)
+        Assert.Equal(ids.Count - 1, afterDelete.Count)
     End Sub
 
-    ''' <summary>The L&amp;D branch master creates a branch for the ticked firm and lists it among the branches.</summary>
+    ''' <summary>The L&amp;D branch master creates a branch for the ticked firm and lists it among the branches, renames it, and deletes it.</summary>
     <Fact>
-    Public Sub BranchIsCreatedForTheTickedFirm()
+    Public Sub BranchIsCreatedModifiedAndDeletedForTheTickedFirm()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim branches As New List(Of String)
+        Dim branches As New List(Of String), modified As String = "", afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnuldbranchmaster")
@@ -286,19 +392,32 @@ Public Class BranchTerminalTests
                                      For r = 0 To list.RowCount - 1
                                          branches.Add(CStr(list.GetRowCellValue(r, "BRANCHCODE")))
                                      Next
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "ctxtbranchname").Text = "FORT BRANCH 2"
+                                     Toolbar(screen, "Save")
+                                     For r = 0 To list.RowCount - 1
+                                         If CStr(list.GetRowCellValue(r, "BRANCHCODE")) = "FORT" Then modified = CStr(list.GetRowCellValue(r, "BRANCHNAME"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To list.RowCount - 1
+                                         afterDelete.Add(CStr(list.GetRowCellValue(r, "BRANCHCODE")))
+                                     Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("FORT", branches)
+        Assert.Equal("FORT BRANCH 2", modified.Trim())
+        Assert.DoesNotContain("FORT", afterDelete)
     End Sub
 
-    ''' <summary>The CTCL terminal master saves a terminal with its replacing client code and product for the chosen firm and lists it.</summary>
+    ''' <summary>The CTCL terminal master saves a terminal with its replacing client code and product for the chosen firm and lists it,
+    ''' changes its replacing code, and deletes it.</summary>
     <Fact>
-    Public Sub CtclTerminalCodeIsSavedAndListed()
+    Public Sub CtclTerminalCodeIsSavedListedModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim terminals As New List(Of String)
+        Dim terminals As New List(Of String), modified As String = "", afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnuCTCLTermMast")
@@ -315,23 +434,70 @@ Public Class BranchTerminalTests
                                      For r = 0 To grid.RowCount - 1
                                          terminals.Add(CStr(grid.GetRowCellValue(r, "Teminal")))
                                      Next
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "cTXtReplaceClientCode").Text = "C0002"
+                                     Toolbar(screen, "Save")
+                                     For r = 0 To grid.RowCount - 1
+                                         If CStr(grid.GetRowCellValue(r, "Teminal")) = "GT01" Then modified = CStr(grid.GetRowCellValue(r, "Replace Code"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To grid.RowCount - 1
+                                         afterDelete.Add(CStr(grid.GetRowCellValue(r, "Teminal")))
+                                     Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("GT01", terminals)
+        Assert.Equal("C0002", modified.Trim())
+        Assert.DoesNotContain("GT01", afterDelete)
     End Sub
 
-    ''' <summary>The IP master's Excel button writes its list to the output folder; the file read back holds the addresses.</summary>
-    <Fact>
-    Public Sub IpListIsExportedToExcel()
+    ''' <summary>The common branch and back office terminal masters' Excel puts their list into the program's spreadsheet window.</summary>
+    <Theory>
+    <InlineData("mnecommbrmaster", "HO")>
+    <InlineData("mnuLdBackOfficeTerminal", "T0001")>
+    Public Sub ListIsShownInTheSpreadsheet(item As String, code As String)
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim cells As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               Dim sheet = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "FrmSpreadSheet" AndAlso f.Visible)
+                               If sheet Is Nothing Then Return
+                               Dim cellsOf = CType(sheet.GetType().GetProperty("SpreadsheetCtrl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(sheet), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
+                               For r = 1 To 20
+                                   For Each c In "ABCDEFGH"
+                                       If cellsOf.Cells(c & r).Value IsNot Nothing Then cells.Add(CStr(cellsOf.Cells(c & r).Value).Trim())
+                                   Next
+                               Next
+                               sheet.Close()
+                           End Sub
+        t.Start()
+        Try
+            menu.Show()
+            Dim screen = OpenFromMenu(menu, item)
+            Toolbar(screen, "Excel")
+            screen.Dispose()
+            menu.Hide()
+        Finally
+            t.Stop()
+        End Try
+        Assert.Contains(code, cells)
+    End Sub
+
+    ''' <summary>The IP and branch group masters' Excel button writes the list to the output folder; the file read back holds its codes.</summary>
+    <Theory>
+    <InlineData("mnuIpMaster", "10.0.0.1")>
+    <InlineData("mnuctclbranchcode", "HOGROUP")>
+    Public Sub ListIsExportedToExcel(item As String, code As String)
         LogIn()
         Dim folder = CStr(GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcLocalOutPutFolder").GetValue(Nothing))
         IO.Directory.CreateDirectory(folder.Replace("\", "/"))
         Dim menu As New WindowsApplication1.frmMenu()
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
-                                     Dim screen = OpenFromMenu(menu, "mnuIpMaster")
+                                     Dim screen = OpenFromMenu(menu, item)
                                      Toolbar(screen, "Excel")
                                      screen.Dispose()
                                      menu.Hide()
@@ -346,15 +512,16 @@ Public Class BranchTerminalTests
                 End Using
             Next
         End Using
-        Assert.Contains("10.0.0.1", text.ToString())
+        Assert.Contains(code, text.ToString())
     End Sub
 
-    ''' <summary>The NEAT terminal master registers a machine for the chosen firm and lists it.</summary>
+    ''' <summary>The NEAT terminal master registers a machine for the chosen firm and lists it, changes its terminal user id, and
+    ''' deletes it (gone when the screen is opened again).</summary>
     <Fact>
-    Public Sub NeatTerminalIsRegistered()
+    Public Sub NeatTerminalIsRegisteredModifiedAndDeleted()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
-        Dim machines As New List(Of String)
+        Dim machines As New List(Of String), modified As String = "", afterDelete As New List(Of String)
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      Dim screen = OpenFromMenu(menu, "mnuNeatTerminalRegistration")
@@ -368,16 +535,39 @@ Public Class BranchTerminalTests
                                      For r = 0 To all.RowCount - 1
                                          machines.Add(CStr(all.GetRowCellValue(r, all.Columns(0))))
                                      Next
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "cTxtTerminalID").Text = "NEAT0002"
+                                     Toolbar(screen, "Save")
+                                     For r = 0 To all.RowCount - 1
+                                         If CStr(all.GetRowCellValue(r, "NeatTerminalMachine")) = "NEATPC01" Then modified = CStr(all.GetRowCellValue(r, "UserID"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                     menu = New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuNeatTerminalRegistration")
+                                     all = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVWAllData")
+                                     For r = 0 To all.RowCount - 1
+                                         afterDelete.Add(CStr(all.GetRowCellValue(r, all.Columns(0))))
+                                     Next
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("NEATPC01", machines)
+        Assert.Equal("NEAT0002", modified.Trim())
+        Assert.True(shown.Any(Function(m) m.EndsWith("Record Deleted Successfully")), String.Join(vbLf, shown))
+        Assert.DoesNotContain("NEATPC01", afterDelete)
     End Sub
 
-    ''' <summary>The IP master's Browse lists the addresses; the one picked is shown on the screen.</summary>
-    <Fact>
-    Public Sub BrowsedAddressIsShown()
+    ''' <summary>The IP, common branch, back office terminal and branch group masters' Browse lists the records and shows the one picked.</summary>
+    <Theory>
+    <InlineData("mnuIpMaster", "ctxtIpAddress", "10.0.0.1")>
+    <InlineData("mnecommbrmaster", "ctxtBranchCode", "HO")>
+    <InlineData("mnuLdBackOfficeTerminal", "cTxtTerminalNo", "T0001")>
+    <InlineData("mnuctclbranchcode", "ctxtctclbranch", "HOGROUP")>
+    Public Sub BrowsedRecordIsShown(item As String, box As String, expected As String)
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim shownAddress As String = Nothing
@@ -385,7 +575,7 @@ Public Class BranchTerminalTests
         AddHandler t.Tick, Sub()
                                Dim browse = Application.OpenForms.OfType(Of WindowsApplication1.FrmCommonBrowse)().FirstOrDefault()
                                If browse Is Nothing OrElse Not browse.Visible Then Return
-                               ' The user presses Enter on the first address listed.
+                               ' The user presses Enter on the first record listed.
                                Dim grid = CType(browse.Controls.Find("grconBrowse", True).Single(), DevExpress.XtraGrid.GridControl)
                                CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
                                Dim rows = grid.Controls.OfType(Of DataGridView)().Single()
@@ -394,16 +584,16 @@ Public Class BranchTerminalTests
         t.Start()
         Try
             menu.Show()
-            Dim screen = OpenFromMenu(menu, "mnuIpMaster")
-            Field(Of Control)(screen, "ctxtIpAddress").Text = ""
+            Dim screen = OpenFromMenu(menu, item)
+            Field(Of Control)(screen, box).Text = ""
             Toolbar(screen, "Browse")
-            shownAddress = Field(Of Control)(screen, "ctxtIpAddress").Text
+            shownAddress = Field(Of Control)(screen, box).Text
             screen.Dispose()
             menu.Hide()
         Finally
             t.Stop()
         End Try
-        Assert.Equal("10.0.0.1", shownAddress)
+        Assert.Equal(expected, shownAddress.Trim())
     End Sub
 
     ''' <summary>Runs the control's own handler of that event (OnKeyDown, OnValidating, ...) as the user's key or leaving the box does.</summary>
@@ -463,6 +653,58 @@ Public Class BranchTerminalTests
             Assert.Contains("JOB01/1", brokerages)
             Assert.Contains("DEL01/0", brokerages)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' The common branch master saves a new common branch with its LD firm and branch and its CDSL and NSDL DP ids and branches, lists
+    ''' it with its firm's name, moves it to another LD branch, and deletes it again.
+    ''' </summary>
+    <Fact>
+    Public Sub CommonBranchIsSavedListedModifiedAndDeleted()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim saved As String = "", modified As String = "", left As New List(Of String)
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnecommbrmaster")
+                                     Toolbar(screen, "Add")
+                                     Field(Of Control)(screen, "ctxtBranchCode").Text = "FORTC"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leLDFirmName").EditValue = "1"
+                                     Field(Of Control)(screen, "ctxtLDBranch").Text = "HO"
+                                     Dim nsdl = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leNSDLDPID")
+                                     nsdl.EditValue = 1D
+                                     Raise(nsdl, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                                     Field(Of Control)(screen, "ctxtNSDLBranch").Text = "NSDLHO"
+                                     Dim cdsl = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leCDSLDPID")
+                                     cdsl.EditValue = 1D
+                                     Raise(cdsl, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                                     Field(Of Control)(screen, "ctxtCDSLBranch").Text = "CDSLHO"
+                                     Toolbar(screen, "Save")
+                                     Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCommonBranch")
+                                     For r = 0 To grid.RowCount - 1
+                                         If CStr(grid.GetRowCellValue(r, "CCOMMONBRANCHCODE")) = "FORTC" Then
+                                             saved = String.Join("/", {"CFIRMNAME", "CLDBRANCHCODE", "NCDSLDPID", "CCDSLBRANCHCODE", "CNSDLDPID", "CNSDLBRANCHCODE"}.Select(Function(c) CStr(grid.GetRowCellValue(r, c)).Trim()))
+                                         End If
+                                     Next
+                                     Toolbar(screen, "Edit")
+                                     Field(Of Control)(screen, "ctxtLDBranch").Text = "MUM"
+                                     Toolbar(screen, "Save")
+                                     For r = 0 To grid.RowCount - 1
+                                         If CStr(grid.GetRowCellValue(r, "CCOMMONBRANCHCODE")) = "FORTC" Then modified = CStr(grid.GetRowCellValue(r, "CLDBRANCHCODE"))
+                                     Next
+                                     Toolbar(screen, "Delete")
+                                     For r = 0 To grid.RowCount - 1
+                                         left.Add(CStr(grid.GetRowCellValue(r, "CCOMMONBRANCHCODE")))
+                                     Next
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub)
+        Assert.True(shown.Any(Function(m) m.EndsWith("::Record Saved Successfully")), String.Join(vbLf, shown))
+        Assert.Contains("Master Details Deleted Successfully", String.Join(vbLf, shown))
+        Assert.EndsWith("/HO/12000000/CDSLHO/IN300001/NSDLHO", saved)
+        Assert.True(shown.Any(Function(m) m.EndsWith("::Record Updated Successfully")), String.Join(vbLf, shown))
+        Assert.Equal("MUM", modified.Trim())
+        Assert.DoesNotContain("FORTC", left)
     End Sub
 
     ''' <summary>The text of a message box (Mono's message window holds it in msgbox_text).</summary>
