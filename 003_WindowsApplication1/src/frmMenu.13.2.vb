@@ -155,4 +155,11 @@ Partial Public Class frmMenu
         mnuLDISINMaster.Enabled = False
     End Sub
 
+    Private Sub mnuDerivativesMVMMargin_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDerivativesMVMMargin.ItemClick
+        MainformDisplay()
+        FrmBravaNixsMVMMarginMaster.MdiParent = Me
+        FrmBravaNixsMVMMarginMaster.Show()
+        mnuDerivativesMVMMargin.Enabled = False
+    End Sub
+
 End Class
