@@ -74,3 +74,7 @@ BEGIN
   END LOOP;
   oresult := '99Record of client ' || icclientboid || ' Saved Successfully';
 END $$;
+
+-- The depository master the client master's load reads for the client's depository role (dpm_satacc_ind: Y, B or
+-- BSDL make it BSDL, NSDL marks an NSDL client); no depository is set up here.
+CREATE TABLE zensatro.dp_mstr (dpm_id numeric, dpm_cd varchar(20), dpm_satacc_ind varchar(4), dpm_deleted_ind numeric);

@@ -33,6 +33,7 @@ Partial Public Class FrmClientMaster_New
     ''' (NORBENO, VELNEDEX, UTI, Dalvezo, stock holding) stay hidden.
     ''' </summary>
     Private Sub InitializeComponentMain()
+        gfrmClientMaster = Me
         Me.loUsrGenInfo = New UsrGenInfo(Me)
         Me.loUsrKRADetails = New UsrKRADetails
         Me.loUsrFATCADet = New UsrFATCADet
@@ -54,6 +55,10 @@ Partial Public Class FrmClientMaster_New
             page.Value.Dock = DockStyle.Fill
             page.Key.Controls.Add(page.Value)
         Next
+        ' The columns the load (FrmClientMaster_New.7) shows, hides or locks by field name.
+        ClientMasterLayout.Fields(loUsrLDDetails.grVwldbankdetails, "bnkstrLabel", "bnkstrfavouringname", "bnkstrBankBranchName", "bnkstraccounttype", "bnkstrmicrnumber", "bnkstrnostro")
+        ClientMasterLayout.Fields(loUsrLDDetails.grVwdpdetails, "nomstractype", "nomstrintestatesha", "nomstrNomiPercentage", "nomstrdematacid")
+        ClientMasterLayout.Fields(loUsrKRADetails.grvwkradirector, "strpantype3", "strorgtype3")
         tabpageNORBENODetails.PageVisible = False
         tabpageVELNEDEXDetails.PageVisible = False
         tabpageUTIDetails.PageVisible = False
@@ -159,6 +164,13 @@ Friend Module ClientMasterLayout
         lc.Root = root
         owner.Controls.Add(lc)
         lc.ResumeLayout(False)
+    End Sub
+
+    ''' <summary>Gives a view the columns of these field names that the screen's code reads and the lost designer held.</summary>
+    Friend Sub Fields(view As DevExpress.XtraGrid.Views.Grid.GridView, ParamArray names As String())
+        For Each name In names
+            If view.Columns(name) Is Nothing Then view.Columns.Add(New DevExpress.XtraGrid.Columns.GridColumn With {.FieldName = name, .Name = name})
+        Next
     End Sub
 End Module
 

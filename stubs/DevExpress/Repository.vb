@@ -638,6 +638,8 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
         ' the editor's check state changed (raised with CheckedChanged)
         Public Event CheckStateChanged As EventHandler
+        ' The value an editor made from this item starts at (the client master's load sets it).
+        Public Property EditValue As Object
     End Class
 
     Public Class RepositoryItemPictureEdit

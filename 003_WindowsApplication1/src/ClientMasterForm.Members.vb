@@ -1,0 +1,265 @@
+' Members that the client master's load, toolbar and grid pieces (FrmClientMaster_New.7, .8, .69 and .83) call and no
+' file declares: the globals, constants and helpers of the program they were written in, each written from its
+' callers and handing on to this program's own helper where one does that work. This program sets none of the other
+' program's settings, so they keep the values given here.
+Imports DevExpress.XtraEditors.Repository
+
+Friend Module ClientMasterFormGlobals
+    ' The open client master, which its pieces reach under this name (set as the form makes its tabs).
+    Friend gfrmClientMaster As FrmClientMaster_New
+
+    ' The other program's texts for the screen's modes, answers and list entries.
+    Friend Const g_str_Nothing As String = ""
+    Friend Const g_str_Yes As String = "Yes"
+    Friend Const g_str_No As String = "No"
+    Friend Const g_str_NoVal As String = "N"
+    Friend Const g_str_0 As String = "0"
+    Friend Const g_str_New As String = "New"
+    Friend Const g_str_mod As String = "Mod"
+    Friend Const g_str_Del As String = "Del"
+    Friend Const g_str_ClientInfo As String = "Client Info"
+    Friend Const g_str_Auth As String = "Authorise"
+    Friend Const g_str_GroupMinor As String = "Group Minor"
+    Friend Const g_str_BankDef As String = "Bank Default"
+    Friend Const g_str_Without As String = "Without"
+    Friend Const g_str_With As String = "With"
+    Friend Const g_str_MultiEntity As String = "MultiEntity"
+    Friend Const g_str_Journal As String = "Journal"
+    Friend Const g_str_SubGroup As String = "SubGroup"
+    Friend Const g_str_LiquidDef As String = "LiquidDef"
+    Friend Const g_str_GuarExist As String = "GuarExist"
+    Friend Const g_str_ExistAccount As String = "ExistAccount"
+    Friend Const g_str_ChildAccount As String = "ChildAccount"
+    Friend Const g_str_FramilAccount As String = "FramilAccount"
+
+    ' The entities (gstrlegal(16)) the load sets the screen up for; this program is none of them.
+    Friend Const UAT As String = "UAT"
+    Friend Const UAT2 As String = "UAT2"
+    Friend Const SYDALIA As String = "SYDALIA"
+    Friend Const NS As String = "NS"
+    Friend Const NORBENO As String = "NORBENO"
+    Friend Const UCC As String = "UCC"
+    Friend Const AUDIT As String = "AUDIT"
+
+    ' The other program's settings and session: the menu opens the screen for a new entry.
+    Friend gstrlegal As String() = Enumerable.Repeat("", 17).ToArray()
+    Friend OraDB_conn As String() = Enumerable.Repeat("", 17).ToArray()
+    Friend gstrSCREEN As String = g_str_New
+    Friend gblnVerifyFlow As Boolean
+    Friend blnDirect As Boolean
+    Friend pCalledFromClientverifySYDALIA As Boolean
+    Friend gbnmbtran As Boolean
+    Friend gstrencryptflag As Integer
+    Friend gstrrandomno As String = ""
+    Friend gstrclientid As String = ""
+    Friend gstrclientidCreate As String = ""
+    Friend gstrmultientity As String = ""
+    Friend gstrmobilemandatory As String = ""
+    Friend gstremailmandatory As String = ""
+    Friend gstrfatcaflag As String = ""
+    Friend gstrtranstype As String = ""
+    Friend gcForce_id As String = ""
+    Friend gaFinYear As String() = {""}
+    Friend gloStrConnect As String = ""
+    Friend garrconnection As String() = {""}
+
+    ' The signed-in user under the names the pieces pass.
+    Friend ReadOnly Property gstrloginid As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+    Friend ReadOnly Property gcLoginUser As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+
+    ' The other program's error log: this program's error handler.
+    Friend Sub ShowErrorLog(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    ' The other program's alert rules for a changed field: it holds none here, so no message is found ("S*").
+    Friend Function getErrLogMsgList(ByVal pcAction As String, ByVal paList As ArrayList, ByVal pcUser As String, ByVal pcCompany As String, ByVal pcFinYear As String, ByVal pnLevel As Integer) As String
+        Return "S*"
+    End Function
+End Module
+
+''' <summary>The other program's connection settings that the depository and link look-ups read.</summary>
+Friend NotInheritable Class myPublic
+    Friend Shared gsdbmsKey As Integer
+    Friend Shared _SQL As Integer = 1
+    Friend Shared _UseEncription As Boolean
+    Friend Shared _sdbmsKey As String() = {""}
+    Friend Shared TrackLog As Single
+    Friend Shared CDSLDpId As Long
+    Friend Shared CDSLBeneAccType As Integer
+End Class
+
+''' <summary>The other program's parameters the grids' rules read.</summary>
+Friend NotInheritable Class CommonGlobals
+    Friend Shared gobjParameters As String() = Enumerable.Repeat("", 17).ToArray()
+    Friend Shared gstrAccountType As String = ""
+End Class
+
+''' <summary>The other program's query helper: this program's LD_DataTable under the signed-in login; a query that
+''' fails gives its error in pcError and no rows.</summary>
+Friend NotInheritable Class clsSQLHelper
+    Friend Shared Function FillTable(ByVal pcSql As String, ByVal pcConnect As String, ByVal pbEncrypt As Boolean, ByVal pcKey As String, ByRef pcError As String, ByVal pnDbms As Integer) As DataTable
+        Return If(LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), pcError), New DataTable)
+    End Function
+End Class
+
+''' <summary>The other program's depository and stock holding records, read through this program's LD_DataTable.</summary>
+Friend NotInheritable Class clsClientMaster
+    Friend Shared Function GetRecord(ByVal pcSql As String, ByVal pcClientId As String, ByVal pcLoginId As String, ByVal pcConnection As String, ByRef pcPosition As String, ByVal pnEncrypt As Integer) As DataTable
+        Return LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), pcPosition)
+    End Function
+End Class
+Friend NotInheritable Class clsStockHolding
+    ''' <summary>The first column of the first row, or an empty text when there is none.</summary>
+    Friend Shared Function GetRecord(ByVal pcSql As String, ByVal pnEncrypt As Integer) As String
+        Dim lcErr As String = ""
+        Dim ldt = LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), lcErr)
+        If ldt Is Nothing OrElse ldt.Rows.Count = 0 Then Return ""
+        Return CStr(ldt.Rows(0)(0))
+    End Function
+End Class
+
+Partial Public Class CryptingEngine
+    ' The form that passes a second argument (the caller's error text), as the other copy of this class takes it.
+    Public Shared Function Decrypt(ByVal toDecrypt As String, ByVal forError As String) As String
+        Return Decrypt(toDecrypt)
+    End Function
+End Class
+
+' The tabs' fields and handlers the load names and no built piece declares. The fields are those of the waiting pieces
+' UsrLDDetails.29 (grvwldjobbingbrokerage) and UsrNSDLDetails.2 (the penny-drop layout items), made here so the load
+' can set them; the handlers the load runs at once are in no file (leldmobilefamily_HandleCreated and
+' leldEmailFamily_HandleCreated are UsrLDDetails.74's, which waits): when those pieces come in, these go.
+Partial Public Class UsrLDDetails
+    ' The brokerage and sub-brokerage views the grids' rules (EnableDisablegrids) name, which no designer declares.
+    Friend WithEvents grvwldjobbingbrokerage As New DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grvwlddeliverybrokerage As New DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grvwldturnoverbrokerage As New DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grvwextrabrokerage As New DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grVwldsubbrk1and2 As New DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grVwldsubbrk3and4 As New DevExpress.XtraGrid.Views.Grid.GridView
+    Public Sub lblCurrenciesSetText_Click(sender As Object, e As EventArgs)
+    End Sub
+    Public Sub grVwldbankdetails_MouseClick(sender As Object, e As EventArgs)
+    End Sub
+    Public Sub grVwdpdetails_MouseClick(sender As Object, e As EventArgs)
+    End Sub
+    Public Sub leldbanktype_HandleCreated(sender As Object, e As EventArgs)
+    End Sub
+    Public Sub leldmobilefamily_HandleCreated(sender As Object, e As EventArgs)
+    End Sub
+    Public Sub leldEmailFamily_HandleCreated(sender As Object, e As EventArgs)
+    End Sub
+    Public Sub cmbAssetTypeDetails_Click(sender As Object, e As EventArgs)
+    End Sub
+    Public Sub ccbUsercode_Click(sender As Object, e As EventArgs)
+    End Sub
+End Class
+
+Partial Public Class UsrNSDLDetails
+    Friend WithEvents LayoutControlItem157 As New DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem159 As New DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem165 As New DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem166 As New DevExpress.XtraLayout.LayoutControlItem
+End Class
+
+Partial Public Class UsrKRADetails
+    Public Sub grvwkradirector_MouseClick(sender As Object, e As EventArgs)
+    End Sub
+    Public Sub TextChangeddpname(sender As Object, e As EventArgs)
+    End Sub
+End Class
+
+Partial Public Class UsrDalveZoDet
+    Public Sub grVwReliGuardianDet_MouseClick(sender As Object, e As EventArgs)
+    End Sub
+End Class
+
+Partial Public Class FrmClientMaster_New
+    ' The status bar's panels and the toolbar the load fills; no designer declares them.
+    Friend WithEvents BarStaticPrimary As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticUpdate As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticSecondary As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticMod As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents barstaticenable As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents barstaticupdat As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents barstaticmodify As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticGroupCode As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticClientcode As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticName As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents grouplink1 As New DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarDeleteMode As New DevExpress.XtraBars.BarStaticItem
+    Friend objclientBar As LDToolBar
+    Friend mblnNSDL As Boolean
+
+    ' The grids' editors the load gives their lists and empty texts; no designer declares them.
+    Friend cmbCDSLMinor As New RepositoryItemImageComboBox
+    Friend cmbCDSLMinor2 As New RepositoryItemImageComboBox
+    Friend cmbCDSLMinor3 As New RepositoryItemImageComboBox
+    Friend cbGroupAccnt As New RepositoryItemImageComboBox
+    Friend cbCDSLDefault As New RepositoryItemImageComboBox
+    Friend repoCDSLDefault As New RepositoryItemImageComboBox
+    Friend clientgrid As New RepositoryItemCheckEdit
+    Friend repolecdslsubstatus As New RepositoryItemLookUpEdit
+    Friend repolestateidentity As New RepositoryItemLookUpEdit
+    Friend repofrequency As New RepositoryItemLookUpEdit
+    Friend repocombofholdtype As New RepositoryItemLookUpEdit
+    Friend repobutdpcode As New RepositoryItemButtonEdit
+    Friend repobutfirstholbank As New RepositoryItemButtonEdit
+    Friend repobutcdslaccount As New RepositoryItemButtonEdit
+    Friend repobutnsdlaccount As New RepositoryItemButtonEdit
+    Friend repobutschudpcode As New RepositoryItemButtonEdit
+    Friend repobutdptype As New RepositoryItemButtonEdit
+    Friend repobutverify As New RepositoryItemButtonEdit
+    Friend repobutverifynsdl As New RepositoryItemButtonEdit
+    Friend repoBcode As New RepositoryItemButtonEdit
+    Friend repocdslpartinno As New RepositoryItemButtonEdit
+    Friend repocdslsubgcode As New RepositoryItemButtonEdit
+    Friend repobutverifyalert As New RepositoryItemButtonEdit
+    Friend repobutverifyalertnsdl As New RepositoryItemButtonEdit
+    Friend repobutNomipan As New RepositoryItemButtonEdit
+    Friend repobutNomRelshipCode As New RepositoryItemButtonEdit
+    Friend repobutnomCDSLRelationcode As New RepositoryItemButtonEdit
+    Friend repobutecs As New RepositoryItemButtonEdit
+    Friend repobutNomiName As New RepositoryItemButtonEdit
+    Friend repobutnomineeguardian As New RepositoryItemButtonEdit
+    Friend repoBTOCRDPTYPE As New RepositoryItemButtonEdit
+    Friend repobutexsistingclient As New RepositoryItemButtonEdit
+    Friend repobutdpbankcode As New RepositoryItemButtonEdit
+    Friend repobutcdslbankcode As New RepositoryItemButtonEdit
+    Friend repobutnsdlbankcode As New RepositoryItemButtonEdit
+    Friend repobutguardianpan As New RepositoryItemButtonEdit
+    Friend repobutguardianname As New RepositoryItemButtonEdit
+    Friend repobutschemecode As New RepositoryItemButtonEdit
+    Friend repobutbranchcode As New RepositoryItemButtonEdit
+    Friend repobutrmcode As New RepositoryItemButtonEdit
+    Friend repobutdealercode As New RepositoryItemButtonEdit
+    Friend repobutintroducer As New RepositoryItemButtonEdit
+
+    ' The load's steps whose code is in no file (the other program's entity and flow set-up): the screen's
+    ' panels keep the actions and mandatory rules their own code gives them, and every section stays as it is.
+    Friend Sub AssignActionHandlerToControls(ByVal poPanel As Control, ByVal pbRemove As Boolean)
+    End Sub
+    Friend Sub AssignMandatoryFields(ByVal poPanel As Object)
+    End Sub
+    Friend Sub SetReadOnly(ByVal pcSection As String)
+    End Sub
+    Friend Sub CheckVisibility()
+    End Sub
+    Friend Sub LoadModuleName()
+    End Sub
+    Friend Sub CalledFromClientverifySYDALIAFun()
+    End Sub
+
+    ' The load's lists by name (.60 fills its grids' lists under GridViewColumn names, which these are not).
+    Friend Sub SetRepoGridLookupEdit(ByVal pcName As String, ByVal pcFirm As String, ByVal pcFlag As String, ByVal pcOther As String)
+    End Sub
+End Class
