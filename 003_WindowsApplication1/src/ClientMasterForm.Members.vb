@@ -54,14 +54,25 @@ Friend Module ClientMasterFormGlobals
     Friend gstrclientid As String = ""
     Friend gstrclientidCreate As String = ""
     Friend gstrmultientity As String = ""
-    Friend gstrmobilemandatory As String = ""
-    Friend gstremailmandatory As String = ""
     Friend gstrfatcaflag As String = ""
     Friend gstrtranstype As String = ""
     Friend gcForce_id As String = ""
     Friend gaFinYear As String() = {""}
     Friend gloStrConnect As String = ""
     Friend garrconnection As String() = {""}
+
+    ' This program's parameters (TBLPARAMETER's CMOBILEMANDATORY and CEMAILMANDATORY, Y or N, read at login) in the
+    ' other program's answers.
+    Friend ReadOnly Property gstrmobilemandatory As String
+        Get
+            Return If(gcmobilemandatory = "Y", g_str_Yes, g_str_No)
+        End Get
+    End Property
+    Friend ReadOnly Property gstremailmandatory As String
+        Get
+            Return If(gcemailmandatory = "Y", g_str_Yes, g_str_No)
+        End Get
+    End Property
 
     ' The signed-in user under the names the pieces pass.
     Friend ReadOnly Property gstrloginid As String
@@ -136,8 +147,10 @@ End Class
 
 ' The tabs' fields and handlers the load names and no built piece declares. The fields are those of the waiting pieces
 ' UsrLDDetails.29 (grvwldjobbingbrokerage) and UsrNSDLDetails.2 (the penny-drop layout items), made here so the load
-' can set them; the handlers the load runs at once are in no file (leldmobilefamily_HandleCreated and
-' leldEmailFamily_HandleCreated are UsrLDDetails.74's, which waits): when those pieces come in, these go.
+' can set them. The handlers the load runs at once are in no file, and set up nothing here: the controls most of them
+' name (lblCurrencies, leldbanktype, cmbAssetTypeDetails, ccbUsercode, grVwReliGuardianDet) are in no file either, and
+' leldmobilefamily_HandleCreated and leldEmailFamily_HandleCreated are UsrLDDetails.74's, which waits with the other
+' program's globals it reads: when those pieces come in, these go.
 Partial Public Class UsrLDDetails
     ' The brokerage and sub-brokerage views the grids' rules (EnableDisablegrids) name, which no designer declares.
     Friend WithEvents grvwldjobbingbrokerage As New DevExpress.XtraGrid.Views.Grid.GridView
@@ -244,19 +257,49 @@ Partial Public Class FrmClientMaster_New
     Friend repobutdealercode As New RepositoryItemButtonEdit
     Friend repobutintroducer As New RepositoryItemButtonEdit
 
-    ' The load's steps whose code is in no file (the other program's entity and flow set-up): the screen's
-    ' panels keep the actions and mandatory rules their own code gives them, and every section stays as it is.
+    ' The load's steps whose code is in no file (the other program's entity and flow set-up, which this program is
+    ' none of): the panels keep the actions their own code gives them.
     Friend Sub AssignActionHandlerToControls(ByVal poPanel As Control, ByVal pbRemove As Boolean)
-    End Sub
-    Friend Sub AssignMandatoryFields(ByVal poPanel As Object)
-    End Sub
-    Friend Sub SetReadOnly(ByVal pcSection As String)
     End Sub
     Friend Sub CheckVisibility()
     End Sub
     Friend Sub LoadModuleName()
     End Sub
     Friend Sub CalledFromClientverifySYDALIAFun()
+    End Sub
+
+    ''' <summary>
+    ''' Gives each field of the panel that Set Mandatory Fields marked mandatory (tblcolumns of the panel's program, as
+    ''' Reset Mandatory Fields lists them: the CDSL and NSDL panels theirs, the others the L&amp;D fields, as
+    ''' setdummydisable applies them) the rule that it may not be blank, as Setmandatory gives it. A panel without a
+    ''' validation provider (the JV details) has no such fields.
+    ''' </summary>
+    Friend Sub AssignMandatoryFields(ByVal poPanel As Object)
+        Dim lcProgram As String = "LD"
+        Dim lcErr As String = ""
+        If TypeOf poPanel Is UsrCDSLDetails Then lcProgram = "CDSL"
+        If TypeOf poPanel Is UsrNSDLDetails Then lcProgram = "NSDL"
+        Dim loProvider = TryCast(poPanel.GetType().GetProperty("DxValidationProvider1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)?.GetValue(poPanel), CCMDXValidationProvider)
+        If loProvider Is Nothing Then Exit Sub
+        Dim lcSql As String = "Select CCONTROLNAME from tblcolumns where cprogramselected = '" & lcProgram & "' " &
+            "and CMANDATORY = 'Y' and ccompcd in ('0000','" & Replace(gCompanyinfo(16) & "", "'", "''") & "')"
+        Dim ldtFields As DataTable = LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcErr)
+        If ldtFields Is Nothing Then Exit Sub
+        For Each ldrField As DataRow In ldtFields.Rows
+            For Each loControl As Control In CType(poPanel, Control).Controls.Find(ldrField("CCONTROLNAME").ToString.Trim, True)
+                loProvider.SetValidationRule(loControl, New DevExpress.XtraEditors.DXErrorProvider.ConditionValidationRule With {
+                    .ConditionOperator = DevExpress.XtraEditors.DXErrorProvider.ConditionOperator.IsNotBlank, .ErrorText = "This value is required"})
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Locks the fields of the general tab's section of this caption (its layout group).</summary>
+    Friend Sub SetReadOnly(ByVal pcSection As String)
+        For Each loGroup In loUsrGenInfo.LayoutControl1.Items.OfType(Of DevExpress.XtraLayout.LayoutControlGroup)().Where(Function(g) g.Text = pcSection)
+            For Each loItem In loGroup.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem)().Where(Function(i) i.Control IsNot Nothing)
+                loItem.Control.Enabled = False
+            Next
+        Next
     End Sub
 
     ' The load's lists by name (.60 fills its grids' lists under GridViewColumn names, which these are not).

@@ -30,7 +30,7 @@ Partial Public Class FrmClientMaster_New
         Try
             'select case control name
             Select Case usrcontrolname.Trim
-                Case "tcGenInfo"
+                Case "tcGenInfo", "General Info"
                     loUsrGenInfo.DxValidationProvider1.SetValidationRule(lccontrol, Nothing)
             End Select
         Catch ex As Exception
@@ -49,7 +49,7 @@ Partial Public Class FrmClientMaster_New
             ConditionValRule.ErrorText = "This value is required"
             'select case control name
             Select Case usrcontrolname.Trim
-                Case "tcGenInfo"
+                Case "tcGenInfo", "General Info"
                     loUsrGenInfo.DxValidationProvider1.SetValidationRule(lccontrol, ConditionValRule)
                 Case "CDSLTab"
                     loUsrCDSLDetails.DxValidationProvider1.SetValidationRule(lccontrol, ConditionValRule)

@@ -33,6 +33,15 @@ Public Class ClientMasterTests
         Return opened
     End Function
 
+    ''' <summary>Closes the screen and the menu as a user does, answering what they show: the toolbar's closing audit
+    ''' (ActionAudit's sp_actionauditdetail, through the service on a Branch login) shows its error when the call fails.</summary>
+    Private Shared Sub Close(screen As Form, menu As Form)
+        LoginTests.Answering(Sub()
+                                 screen?.Close()
+                                 menu.Close()
+                             End Sub)
+    End Sub
+
     Private Shared Function Mode() As String
         Return CStr(Program.GetType("WindowsApplication1.generalmodule").GetField("gcClmastOption").GetValue(Nothing))
     End Function
@@ -72,8 +81,34 @@ Public Class ClientMasterTests
             Assert.False(Member(Of Control)(screen, "leAcType").Enabled)
             Assert.Equal("tabgeneralinfo", Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "TabControl").SelectedTabPage.Name)
         Finally
-            screen?.Close()
-            menu.Close()
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>A field marked mandatory for the L&amp;D program (a tblcolumns row, as Set Mandatory Fields marks it) may
+    ''' not stay blank on the client master: the general tab's check fails on it with the form's own text until it is
+    ''' filled.</summary>
+    <Fact>
+    Public Sub FieldMarkedMandatoryMayNotStayBlank()
+        LogIn()
+        Dim execute = Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        execute.Invoke(Nothing, {"insert into tblcolumns (cprogramselected, ccompcd, ctablename, ccolumnname, ccontrolcaption, ccontrolname, ccontroltype, ncolumnindex, cmandatory) values ('LD', '0000', 'tblLdClDetails', 'cFirstName', 'First Name', 'ctxtGenfirstname', 'TXT', 90, 'Y')"})
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Dim genInfo = Member(Of Control)(screen, "loUsrGenInfo")
+            Dim check = Member(Of DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider)(genInfo, "DxValidationProvider1")
+            Dim firstName = Member(Of Control)(genInfo, "ctxtGenfirstname")
+            Assert.False(check.Validate())
+            Assert.Equal({firstName}, check.GetInvalidControls())
+            Assert.Equal("This value is required", check.GetValidationRule(firstName).ErrorText)
+            firstName.Text = "ASHA"
+            Assert.True(check.Validate())
+        Finally
+            Close(screen, menu)
+            execute.Invoke(Nothing, {"delete from tblcolumns where ccontrolname = 'ctxtGenfirstname'"})
         End Try
     End Sub
 
@@ -119,7 +154,7 @@ Public Class ClientMasterTests
                 Assert.Equal("9 LAKE ROAD", address.Text)
             Finally
                 OtherMastersTests.Doing(Sub() Toolbar(screen, "Exit"))
-                menu.Close()
+                Close(Nothing, menu)
             End Try
             Assert.False(screen.Visible)
         End Using
@@ -141,7 +176,7 @@ Public Class ClientMasterTests
             Assert.Equal("12 MG ROAD", address.Text)
         Finally
             OtherMastersTests.Doing(Sub() Toolbar(screen, "Exit"))
-            menu.Close()
+            Close(Nothing, menu)
         End Try
     End Sub
 
@@ -161,8 +196,7 @@ Public Class ClientMasterTests
             Assert.Equal("False", answer)
             Assert.Equal({"ZENSATRO - PAN Verify"}, shown)
         Finally
-            screen?.Close()
-            menu.Close()
+            Close(screen, menu)
         End Try
     End Sub
 
@@ -214,8 +248,7 @@ Public Class ClientMasterTests
                     Assert.Equal("ZENSATRO - PAN Verify", shown.Last())
                     Assert.Equal("", answer)
                 Finally
-                    screen?.Close()
-                    menu.Close()
+                    Close(screen, menu)
                 End Try
             Finally
                 loginType.SetValue(Nothing, 0)
