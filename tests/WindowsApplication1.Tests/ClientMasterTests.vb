@@ -86,13 +86,16 @@ Public Class ClientMasterTests
     End Sub
 
     ''' <summary>A field marked mandatory for the L&amp;D program (a tblcolumns row, as Set Mandatory Fields marks it) may
-    ''' not stay blank on the client master: the general tab's check fails on it with the form's own text until it is
-    ''' filled.</summary>
+    ''' not stay blank on the client master, nor the mobile number where the parameters make it mandatory: the general
+    ''' tab's check fails on them with the form's own text until they are filled.</summary>
     <Fact>
     Public Sub FieldMarkedMandatoryMayNotStayBlank()
         LogIn()
         Dim execute = Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
         execute.Invoke(Nothing, {"insert into tblcolumns (cprogramselected, ccompcd, ctablename, ccolumnname, ccontrolcaption, ccontrolname, ccontroltype, ncolumnindex, cmandatory) values ('LD', '0000', 'tblLdClDetails', 'cFirstName', 'First Name', 'ctxtGenfirstname', 'TXT', 90, 'Y')"})
+        Dim mobileMandatory = Program.GetType("WindowsApplication1.generalmodule").GetField("gcmobilemandatory")
+        Dim parameter = mobileMandatory.GetValue(Nothing)
+        mobileMandatory.SetValue(Nothing, "Y")
         Dim menu As New WindowsApplication1.frmMenu()
         Dim shown As List(Of String) = Nothing
         Dim screen As Form = Nothing
@@ -101,13 +104,16 @@ Public Class ClientMasterTests
             Dim genInfo = Member(Of Control)(screen, "loUsrGenInfo")
             Dim check = Member(Of DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider)(genInfo, "DxValidationProvider1")
             Dim firstName = Member(Of Control)(genInfo, "ctxtGenfirstname")
+            Dim mobile = Member(Of Control)(genInfo, "ctxtGenmobileno")
             Assert.False(check.Validate())
-            Assert.Equal({firstName}, check.GetInvalidControls())
+            Assert.Equal({firstName, mobile}, check.GetInvalidControls())
             Assert.Equal("This value is required", check.GetValidationRule(firstName).ErrorText)
             firstName.Text = "ASHA"
+            mobile.Text = "9800000001"
             Assert.True(check.Validate())
         Finally
             Close(screen, menu)
+            mobileMandatory.SetValue(Nothing, parameter)
             execute.Invoke(Nothing, {"delete from tblcolumns where ccontrolname = 'ctxtGenfirstname'"})
         End Try
     End Sub
