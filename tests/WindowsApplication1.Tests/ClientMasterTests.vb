@@ -33,6 +33,15 @@ Public Class ClientMasterTests
         Return opened
     End Function
 
+    ''' <summary>Closes the screen and the menu as a user does, answering what they show: the toolbar's closing audit
+    ''' (ActionAudit's sp_actionauditdetail, through the service on a Branch login) shows its error when the call fails.</summary>
+    Private Shared Sub Close(screen As Form, menu As Form)
+        LoginTests.Answering(Sub()
+                                 screen?.Close()
+                                 menu.Close()
+                             End Sub)
+    End Sub
+
     Private Shared Function Mode() As String
         Return CStr(Program.GetType("WindowsApplication1.generalmodule").GetField("gcClmastOption").GetValue(Nothing))
     End Function
@@ -63,9 +72,49 @@ Public Class ClientMasterTests
             ' The pages of other firms' details stay off the tab strip.
             Assert.NotNull(Member(Of Control)(screen, "tbpagFatcaDetails").Parent)
             Assert.Null(Member(Of Control)(screen, "tbpagStkHoldPg").Parent)
+            ' Its load (FrmClientMaster_New.7) ran to its end: a new entry's title, the client code and name boxes
+            ' locked until a code is given, the general tab in front. Its CDSL and NSDL DP id look-ups
+            ' (CDSLdpID_Get, NSDLDPID_Get) are another program's query names, not SQL: the query helper shows each error.
+            Assert.Equal(New String() {"ZENSATRO -  Application Error", "ZENSATRO -  Application Error"}, shown.ToArray())
+            Assert.Equal("Client Master", screen.Text)
+            Assert.False(Member(Of Control)(screen, "ctxtClientCode").Enabled)
+            Assert.False(Member(Of Control)(screen, "leAcType").Enabled)
+            Assert.Equal("tabgeneralinfo", Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "TabControl").SelectedTabPage.Name)
         Finally
-            screen?.Close()
-            menu.Close()
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>A field marked mandatory for the L&amp;D program (a tblcolumns row, as Set Mandatory Fields marks it) may
+    ''' not stay blank on the client master, nor the mobile number where the parameters make it mandatory: the general
+    ''' tab's check fails on them with the form's own text until they are filled.</summary>
+    <Fact>
+    Public Sub FieldMarkedMandatoryMayNotStayBlank()
+        LogIn()
+        Dim execute = Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        execute.Invoke(Nothing, {"insert into tblcolumns (cprogramselected, ccompcd, ctablename, ccolumnname, ccontrolcaption, ccontrolname, ccontroltype, ncolumnindex, cmandatory) values ('LD', '0000', 'tblLdClDetails', 'cFirstName', 'First Name', 'ctxtGenfirstname', 'TXT', 90, 'Y')"})
+        Dim mobileMandatory = Program.GetType("WindowsApplication1.generalmodule").GetField("gcmobilemandatory")
+        Dim parameter = mobileMandatory.GetValue(Nothing)
+        mobileMandatory.SetValue(Nothing, "Y")
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Dim genInfo = Member(Of Control)(screen, "loUsrGenInfo")
+            Dim check = Member(Of DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider)(genInfo, "DxValidationProvider1")
+            Dim firstName = Member(Of Control)(genInfo, "ctxtGenfirstname")
+            Dim mobile = Member(Of Control)(genInfo, "ctxtGenmobileno")
+            Assert.False(check.Validate())
+            Assert.Equal({firstName, mobile}, check.GetInvalidControls())
+            Assert.Equal("This value is required", check.GetValidationRule(firstName).ErrorText)
+            firstName.Text = "ASHA"
+            mobile.Text = "9800000001"
+            Assert.True(check.Validate())
+        Finally
+            Close(screen, menu)
+            mobileMandatory.SetValue(Nothing, parameter)
+            execute.Invoke(Nothing, {"delete from tblcolumns where ccontrolname = 'ctxtGenfirstname'"})
         End Try
     End Sub
 
@@ -111,7 +160,7 @@ Public Class ClientMasterTests
                 Assert.Equal("9 LAKE ROAD", address.Text)
             Finally
                 OtherMastersTests.Doing(Sub() Toolbar(screen, "Exit"))
-                menu.Close()
+                Close(Nothing, menu)
             End Try
             Assert.False(screen.Visible)
         End Using
@@ -133,7 +182,7 @@ Public Class ClientMasterTests
             Assert.Equal("12 MG ROAD", address.Text)
         Finally
             OtherMastersTests.Doing(Sub() Toolbar(screen, "Exit"))
-            menu.Close()
+            Close(Nothing, menu)
         End Try
     End Sub
 
@@ -153,8 +202,7 @@ Public Class ClientMasterTests
             Assert.Equal("False", answer)
             Assert.Equal({"ZENSATRO - PAN Verify"}, shown)
         Finally
-            screen?.Close()
-            menu.Close()
+            Close(screen, menu)
         End Try
     End Sub
 
@@ -206,8 +254,7 @@ Public Class ClientMasterTests
                     Assert.Equal("ZENSATRO - PAN Verify", shown.Last())
                     Assert.Equal("", answer)
                 Finally
-                    screen?.Close()
-                    menu.Close()
+                    Close(screen, menu)
                 End Try
             Finally
                 loginType.SetValue(Nothing, 0)
