@@ -53,13 +53,6 @@ Partial Public Class frmMenu
         Me.mnuidbisourcebankbranch.Enabled = False
     End Sub
 
-    Private Sub mnuidbisourcebank_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebank.ItemClick
-        MainformDisplay()
-        frmIdbibankmast.MdiParent = Me
-        frmIdbibankmast.Show()
-        Me.mnuidbisourcebank.Enabled = False
-    End Sub
-
     Private Sub mnuidbisourcebranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebranch.ItemClick
         MainformDisplay()
         frmidbisourcebrmast.MdiParent = Me
@@ -106,27 +99,6 @@ Partial Public Class frmMenu
         frmidbifranchiseemast.MdiParent = Me
         frmidbifranchiseemast.Show()
         Me.mnuNorbenoFranchisee.Enabled = False
-    End Sub
-
-    Private Sub mnuNorbenoProfile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoProfile.ItemClick
-        MainformDisplay()
-        frmidbiprofilemast.MdiParent = Me
-        frmidbiprofilemast.Show()
-        Me.mnuNorbenoProfile.Enabled = False
-    End Sub
-
-    Private Sub mnuidbiagentcategory_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbiagentcategory.ItemClick
-        MainformDisplay()
-        frmidbiagentcatagmast.MdiParent = Me
-        frmidbiagentcatagmast.Show()
-        Me.mnuidbiagentcategory.Enabled = False
-    End Sub
-
-    Private Sub mnuNorbenoCity_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoCity.ItemClick
-        MainformDisplay()
-        frmidbicitymast.MdiParent = Me
-        frmidbicitymast.Show()
-        Me.mnuNorbenoCity.Enabled = False
     End Sub
 
     Private Sub mnuNorbenoICMSDst_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoICMSDst.ItemClick
@@ -190,13 +162,6 @@ Partial Public Class frmMenu
         frmUtiOccuMast.MdiParent = Me
         frmUtiOccuMast.Show()
         Me.mnuutioccupation.Enabled = False
-    End Sub
-
-    Private Sub mnuNorbenoState_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoState.ItemClick
-        MainformDisplay()
-        frmNORBENOStateMast.MdiParent = Me
-        frmNORBENOStateMast.Show()
-        Me.mnuNorbenoState.Enabled = False
     End Sub
 
     Private Sub mnucompparameter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucompparameter.ItemClick

@@ -89,6 +89,9 @@ Namespace DevExpress.XtraEditors
                 NameUnnamedControls(loControl.Controls)
             Next
         End Sub
+
+        ''' <summary>Whether a maximized MDI child shows its menu in the parent's bar; the menu here has no MDI bar to merge into.</summary>
+        Public Property AllowMdiBar As Boolean
     End Class
 
     Public Class XtraUserControl
