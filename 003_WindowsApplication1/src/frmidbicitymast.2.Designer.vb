@@ -10,6 +10,7 @@ Partial Class frmidbicitymast
         End If
         MyBase.Dispose(disposing)
     End Sub
+    Private components As System.ComponentModel.IContainer
 
     'Windows 窗体设计器所必需的
 
@@ -502,4 +503,36 @@ Partial Class frmidbicitymast
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents DxErrorProvider As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents DxValidationProvider As DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents imgNORBENOCityMaster As DevExpress.Utils.ImageCollection
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents BarButtonItem1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents grConNORBENOCityMaster As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grVwNORBENOCityMaster As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CCITYCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCITYNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CREGIONCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CREGIONNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
+    Friend WithEvents GrpUtiCityMaster As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ctxtNORBENORegionName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNORBENOCityName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblNORBENORegionCode As DevExpress.XtraEditors.LabelControl
+    Private WithEvents ctxtNORBENOCityName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNORBENOCitycode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtNORBENOCityCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents pnlGrid As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pnlDetail As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents BarStaticItem As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents leNORBENORegionCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents DNFillDisplay As DevExpress.XtraEditors.DataNavigator
 End Class

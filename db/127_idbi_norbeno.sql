@@ -1,0 +1,109 @@
+-- NORBENO (IDBI) masters (client screen group B-IDBI-UTI-masters, its NORBENO screens): the tables the
+-- screens read and the procedures their Save and Delete call (ZENSATRO.SP_IDBI...). Each procedure takes
+-- the screen's arguments in the screen's order: the result text first (OUT: "99" and a message when done,
+-- "98Error..." with the reason otherwise), then the mode ("I" add, "U" edit, "D" delete) and the fields.
+-- The region and the profile stand under two names in the screens' SQL (tblidbiregion and tblNORBENORegion,
+-- tblidbiprofile and tblNorbenoProfile): one table each, the other name a view of it.
+
+CREATE TABLE zensatro.tblnorbenoagentcatg (
+  cagentcatgcode varchar(10) PRIMARY KEY,
+  cagentcatgname varchar(100) NOT NULL,
+  cagentcatgremark varchar(100));
+
+CREATE TABLE zensatro.tblidbibank (
+  cbankcode varchar(10) PRIMARY KEY,
+  cbankname varchar(50) NOT NULL);
+
+CREATE TABLE zensatro.tblidbiregion (
+  cregioncode varchar(10) PRIMARY KEY,
+  cregionname varchar(50) NOT NULL);
+CREATE VIEW zensatro.tblnorbenoregion AS SELECT cregioncode, cregionname FROM zensatro.tblidbiregion;
+
+CREATE TABLE zensatro.tblnorbenocity (
+  ccitycode varchar(5) PRIMARY KEY,
+  ccityname varchar(20) NOT NULL,
+  cregioncode varchar(10) NOT NULL REFERENCES zensatro.tblidbiregion);
+
+CREATE TABLE zensatro.tblidbiprofile (
+  cprofileid varchar(10) PRIMARY KEY,
+  cprofilename varchar(50) NOT NULL,
+  cremarks varchar(100));
+CREATE VIEW zensatro.tblnorbenoprofile AS SELECT cprofileid, cprofilename, cremarks FROM zensatro.tblidbiprofile;
+
+CREATE TABLE zensatro.tblnorbenostate (
+  cstatecode varchar(5) PRIMARY KEY,
+  cstatename varchar(50) NOT NULL);
+
+-- Add, change or delete the row of p_table whose key p_keycol is p_key; p_cols and p_vals are the other columns.
+CREATE FUNCTION zensatro.save_idbi_master(p_table text, p_keycol text, p_uact varchar, p_key varchar,
+                                          p_cols text[], p_vals text[]) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE n integer;
+BEGIN
+  IF coalesce(p_key, '') = '' THEN RETURN '98Error: the code is empty'; END IF;
+  EXECUTE format('SELECT count(*) FROM zensatro.%I WHERE %I = $1', p_table, p_keycol) INTO n USING p_key;
+  IF upper(p_uact) = 'I' THEN
+    IF n > 0 THEN RETURN '98Error: the code ' || p_key || ' already exists'; END IF;
+    EXECUTE format('INSERT INTO zensatro.%I (%I, %s) SELECT $1, %s', p_table, p_keycol,
+                   (SELECT string_agg(quote_ident(c), ', ') FROM unnest(p_cols) c),
+                   (SELECT string_agg(format('$2[%s]', i), ', ') FROM generate_subscripts(p_cols, 1) i))
+      USING p_key, p_vals;
+    RETURN '99Record Saved Successfully';
+  END IF;
+  IF n = 0 THEN RETURN '98Error: the code ' || p_key || ' does not exist'; END IF;
+  IF upper(p_uact) = 'U' THEN
+    EXECUTE format('UPDATE zensatro.%I SET %s WHERE %I = $1', p_table,
+                   (SELECT string_agg(format('%I = $2[%s]', p_cols[i], i), ', ') FROM generate_subscripts(p_cols, 1) i),
+                   p_keycol) USING p_key, p_vals;
+    RETURN '99Record Updated Successfully';
+  ELSIF upper(p_uact) = 'D' THEN
+    EXECUTE format('DELETE FROM zensatro.%I WHERE %I = $1', p_table, p_keycol) USING p_key;
+    RETURN '99Record Deleted Successfully';
+  END IF;
+  RETURN '98Error: unknown mode ' || coalesce(p_uact, '');
+END $$;
+
+CREATE PROCEDURE zensatro.sp_idbiagcatmast(OUT oresult varchar, IN iuact varchar, IN icagentcatgcode varchar,
+  IN icagentcatgname varchar, IN icagentcatgremark varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblnorbenoagentcatg', 'cagentcatgcode', iuact, trim(icagentcatgcode),
+    ARRAY['cagentcatgname', 'cagentcatgremark'], ARRAY[trim(icagentcatgname), trim(icagentcatgremark)]);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_idbibankmast(OUT oresult varchar, IN iuact varchar, IN icbankcode varchar, IN icbankname varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbibank', 'cbankcode', iuact, trim(icbankcode),
+    ARRAY['cbankname'], ARRAY[trim(icbankname)]);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_idbicitymast(OUT oresult varchar, IN iuact varchar, IN iccitycode varchar,
+  IN iccityname varchar, IN icregioncode varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF upper(iuact) IN ('I', 'U') AND NOT EXISTS (SELECT 1 FROM zensatro.tblidbiregion WHERE cregioncode = trim(icregioncode)) THEN
+    oresult := '98Error: the region ' || coalesce(icregioncode, '') || ' does not exist';
+    RETURN;
+  END IF;
+  oresult := zensatro.save_idbi_master('tblnorbenocity', 'ccitycode', iuact, trim(iccitycode),
+    ARRAY['ccityname', 'cregioncode'], ARRAY[trim(iccityname), trim(icregioncode)]);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_idbiprofilemast(OUT oresult varchar, IN iuact varchar, IN icprofileid varchar,
+  IN icprofilename varchar, IN icremarks varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbiprofile', 'cprofileid', iuact, trim(icprofileid),
+    ARRAY['cprofilename', 'cremarks'], ARRAY[trim(icprofilename), trim(icremarks)]);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_idbistatemast(OUT oresult varchar, IN iuact varchar, IN icstatecode varchar, IN icstatename varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblnorbenostate', 'cstatecode', iuact, trim(icstatecode),
+    ARRAY['cstatename'], ARRAY[trim(icstatename)]);
+END $$;
+
+-- The regions the city master's region look-up offers.
+INSERT INTO zensatro.tblidbiregion (cregioncode, cregionname) VALUES ('NR', 'NORTH REGION'), ('WR', 'WEST REGION');

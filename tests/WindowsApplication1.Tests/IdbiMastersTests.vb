@@ -1,0 +1,68 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The NORBENO (IDBI) masters (group B-IDBI-UTI-masters) as frmMenu opens them for the seeded user after the HO login,
+' driven through their own toolbars against the local database (db/start.sh, db/127_idbi_norbeno.sql); the steps
+' are OtherMastersTests' (menu item, toolbar buttons, browse pick, message answers). Needs an X display.
+Public Class IdbiMastersTests
+    Private Shared Function Rows(sql As String) As DataTable
+        Return OtherMastersTests.Rows(sql)
+    End Function
+
+    ''' <summary>
+    ''' One master through its toolbar: Exit closes it; then add two records and save
+    ''' each, find the first again with Browse, change its name and save, delete the second.
+    ''' </summary>
+    <Theory>
+    <InlineData("mnuidbiagentcategory", "frmidbiagentcatagmast", "ctxtAgentCatgCode", "ctxtAgentCatgName", "tblnorbenoagentcatg", "cagentcatgcode", "cagentcatgname", "AC1", "AC2", "Retail", "Corporate", "Retailers")>
+    <InlineData("mnuidbisourcebank", "frmIdbibankmast", "ctxtBankCode", "ctxtBankName", "tblidbibank", "cbankcode", "cbankname", "SB1", "SB2", "Canara", "Syndicate", "CanaraBank")>
+    <InlineData("mnuNorbenoCity", "frmidbicitymast", "ctxtNORBENOCityCode", "ctxtNORBENOCityName", "tblnorbenocity", "ccitycode", "ccityname", "PUN", "NSK", "Pune", "Nashik", "Poona", "leNORBENORegionCode=WR")>
+    <InlineData("mnuNorbenoProfile", "frmidbiprofilemast", "ctxtProfileID", "ctxtProfileName", "tblidbiprofile", "cprofileid", "cprofilename", "P1", "P2", "Salaried", "Business", "Salary")>
+    <InlineData("mnuNorbenoState", "frmNORBENOStateMast", "ctxtStateCode", "ctxtStateName", "tblnorbenostate", "cstatecode", "cstatename", "MH", "GJ", "Maharashtra", "Gujarat", "Mumbai")>
+    Public Sub MasterAddsFindsModifiesAndDeletesThroughItsToolbar(item As String, screenName As String, codeBox As String, nameBox As String, table As String,
+                                                                 codeColumn As String, nameColumn As String, first As String, second As String,
+                                                                 firstText As String, secondText As String, changedText As String,
+                                                                 Optional choice As String = Nothing)
+        Dim opened = OtherMastersTests.Opened(item, screenName)
+        Try
+            Dim asked = OtherMastersTests.Click(opened.Screen, "Exit")
+            Assert.True(opened.Screen.IsDisposed, String.Join("|", asked))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+
+        opened = OtherMastersTests.Opened(item, screenName)
+        Dim screen = opened.Screen
+        Try
+            For Each row In {(first, firstText), (second, secondText)}
+                OtherMastersTests.Click(screen, "Add")
+                OtherMastersTests.Type(screen, codeBox, row.Item1)
+                OtherMastersTests.Type(screen, nameBox, row.Item2)
+                For Each pick In If(choice, "").Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
+                    CType(OtherMastersTests.Member(screen, pick.Split("="c)(0)), DevExpress.XtraEditors.BaseEdit).EditValue = pick.Split("="c)(1)
+                Next
+                Dim saved = OtherMastersTests.Click(screen, "Save")
+                Assert.True(saved.Contains("Record Saved Successfully"), String.Join("|", saved))
+            Next
+            Dim stored = Rows($"select {nameColumn} from {table} where {codeColumn} in ('{first}', '{second}') order by {codeColumn} = '{second}'")
+            Assert.Equal({firstText, secondText}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+
+            Dim found = OtherMastersTests.Click(screen, "Browse", pick:=first)
+            Assert.True(first = CStr(OtherMastersTests.Member(screen, codeBox).Text), String.Join("|", found))
+            Assert.Equal(firstText, CStr(OtherMastersTests.Member(screen, nameBox).Text))
+
+            OtherMastersTests.Click(screen, "Edit")
+            OtherMastersTests.Type(screen, nameBox, changedText)
+            Dim updated = OtherMastersTests.Click(screen, "Save")
+            Assert.True(updated.Contains("Record Updated Successfully"), String.Join("|", updated))
+            Assert.Equal(changedText, CStr(Rows($"select {nameColumn} from {table} where {codeColumn} = '{first}'").Rows(0)(0)))
+
+            OtherMastersTests.Click(screen, "Browse", pick:=second)
+            OtherMastersTests.Click(screen, "Delete")
+            Assert.Equal(0, Rows($"select 1 from {table} where {codeColumn} = '{second}'").Rows.Count)
+            Assert.Equal(1, Rows($"select 1 from {table} where {codeColumn} = '{first}'").Rows.Count)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+End Class
