@@ -65,4 +65,56 @@ Public Class IdbiMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The bank master's code checks as the user leaves the code box on a new record: an empty code, then a code
+    ''' that is there already, each shows the screen's own message.
+    ''' </summary>
+    <Fact>
+    Public Sub EmptyOrExistingCodeShowsTheScreensOwnMessage()
+        Dim opened = OtherMastersTests.Opened("mnuidbisourcebank", "frmIdbibankmast")
+        Dim screen = opened.Screen
+        Dim nameBox = CType(OtherMastersTests.Member(screen, "ctxtBankName"), Control)
+        Dim codeBox = CType(OtherMastersTests.Member(screen, "ctxtBankCode"), Control)
+        Try
+            OtherMastersTests.Click(screen, "Add")
+            Assert.Equal("Code Cannot be Blank", OtherMastersTests.Doing(Sub() nameBox.Focus(), DialogResult.OK).First())
+
+            OtherMastersTests.Type(screen, "ctxtBankCode", "IDB")
+            OtherMastersTests.Type(screen, "ctxtBankName", "Idbi")
+            OtherMastersTests.Click(screen, "Save")
+            OtherMastersTests.Click(screen, "Add")
+            OtherMastersTests.Doing(Sub() codeBox.Focus(), DialogResult.OK)
+            OtherMastersTests.Type(screen, "ctxtBankCode", "IDB")
+            Assert.Equal("Code Already Exist", OtherMastersTests.Doing(Sub() nameBox.Focus(), DialogResult.OK).First())
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>On a Branch login the state master adds, finds and deletes a state through the service's host.</summary>
+    <Fact>
+    Public Sub BranchLoginSavesFindsAndDeletesThroughTheService()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuNorbenoState", "frmNORBENOStateMast", branch:=True)
+                Dim screen = opened.Screen
+                OtherMastersTests.Click(screen, "Add")
+                OtherMastersTests.Type(screen, "ctxtStateCode", "KA")
+                OtherMastersTests.Type(screen, "ctxtStateName", "Karnataka")
+                Assert.Contains("Record Saved Successfully", OtherMastersTests.Click(screen, "Save"))
+                Assert.Equal("Karnataka", CStr(Rows("select cstatename from tblnorbenostate where cstatecode = 'KA'").Rows(0)(0)))
+
+                OtherMastersTests.Click(screen, "Browse", pick:="KA")
+                Assert.Equal("Karnataka", CStr(OtherMastersTests.Member(screen, "ctxtStateName").Text))
+                OtherMastersTests.Click(screen, "Delete")
+                Assert.Equal(0, Rows("select 1 from tblnorbenostate where cstatecode = 'KA'").Rows.Count)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
 End Class
