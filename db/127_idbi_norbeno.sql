@@ -33,6 +33,17 @@ CREATE VIEW zensatro.tblnorbenoprofile AS SELECT cprofileid, cprofilename, crema
 CREATE TABLE zensatro.tblnorbenostate (
   cstatecode varchar(5) PRIMARY KEY,
   cstatename varchar(50) NOT NULL);
+-- The source branch master's look-ups name the city and the state tblidbicity and tblidbistate.
+CREATE VIEW zensatro.tblidbicity AS SELECT ccitycode, ccityname, cregioncode FROM zensatro.tblnorbenocity;
+CREATE VIEW zensatro.tblidbistate AS SELECT cstatecode, cstatename FROM zensatro.tblnorbenostate;
+
+CREATE TABLE zensatro.tblidbisourcebr (
+  csbrcode varchar(10) PRIMARY KEY,
+  csbrname varchar(50) NOT NULL,
+  cregioncode varchar(10), ccitycode varchar(5),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  ccity varchar(50), cstate varchar(50), cpin varchar(10), ccountry varchar(50),
+  cphonenumber varchar(30), cfaxnumber varchar(30), ccontactperson varchar(50));
 
 -- Add, change or delete the row of p_table whose key p_keycol is p_key; p_cols and p_vals are the other columns.
 CREATE FUNCTION zensatro.save_idbi_master(p_table text, p_keycol text, p_uact varchar, p_key varchar,
@@ -105,5 +116,22 @@ BEGIN
     ARRAY['cstatename'], ARRAY[trim(icstatename)]);
 END $$;
 
+CREATE PROCEDURE zensatro.sp_idbisourcebrmast(OUT oresult varchar, IN iuact varchar, IN icsbrcode varchar, IN icsbrname varchar,
+  IN icregioncode varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iccity varchar,
+  IN icstate varchar, IN icpin varchar, IN iccountry varchar, IN icphonenumber varchar, IN icfaxnumber varchar,
+  IN iccontactperson varchar, IN iccitycode varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbisourcebr', 'csbrcode', iuact, trim(icsbrcode),
+    ARRAY['csbrname', 'cregioncode', 'caddress1', 'caddress2', 'caddress3', 'ccity', 'cstate', 'cpin', 'ccountry',
+          'cphonenumber', 'cfaxnumber', 'ccontactperson', 'ccitycode'],
+    ARRAY[trim(icsbrname), trim(icregioncode), trim(icaddress1), trim(icaddress2), trim(icaddress3), trim(iccity),
+          trim(icstate), trim(icpin), trim(iccountry), trim(icphonenumber), trim(icfaxnumber), trim(iccontactperson),
+          trim(iccitycode)]);
+END $$;
+
 -- The regions the city master's region look-up offers.
 INSERT INTO zensatro.tblidbiregion (cregioncode, cregionname) VALUES ('NR', 'NORTH REGION'), ('WR', 'WEST REGION');
+-- A city and a state for the source branch master's look-ups.
+INSERT INTO zensatro.tblnorbenocity (ccitycode, ccityname, cregioncode) VALUES ('PNJ', 'PANAJI', 'WR');
+INSERT INTO zensatro.tblnorbenostate (cstatecode, cstatename) VALUES ('GA', 'GOA');

@@ -53,13 +53,6 @@ Partial Public Class frmMenu
         Me.mnuidbisourcebankbranch.Enabled = False
     End Sub
 
-    Private Sub mnuidbisourcebranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebranch.ItemClick
-        MainformDisplay()
-        frmidbisourcebrmast.MdiParent = Me
-        frmidbisourcebrmast.Show()
-        Me.mnuidbisourcebranch.Enabled = False
-    End Sub
-
     Private Sub mnuNSDLFamily_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlfamily.ItemClick
         MainformDisplay()
         ' NSDL and CDSL use the same form class and differ only in the DpDetail they are given.

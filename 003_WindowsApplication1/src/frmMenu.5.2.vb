@@ -350,4 +350,11 @@ Partial Public Class frmMenu
         Me.mnuNorbenoState.Enabled = False
     End Sub
 
+    Private Sub mnuidbisourcebranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebranch.ItemClick
+        MainformDisplay()
+        frmidbisourcebrmast.MdiParent = Me
+        frmidbisourcebrmast.Show()
+        Me.mnuidbisourcebranch.Enabled = False
+    End Sub
+
 End Class

@@ -1,6 +1,9 @@
 Partial Class frmidbisourcebrmast
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents leCityMast As DevExpress.XtraEditors.LookUpEdit
+
     Friend WithEvents GrpAddressDetails As DevExpress.XtraEditors.GroupControl
     Friend WithEvents lblPincode As DevExpress.XtraEditors.LabelControl
     Friend WithEvents lblCountry As DevExpress.XtraEditors.LabelControl

@@ -210,14 +210,14 @@ Public Class frmidbisourcebrmast
             lcQueryString = ""
 
             lcQueryString = lcQueryString & " Select tblidbisourcebr.cSbrcode as cSbrcode, tblidbisourcebr.cSbrname as cSbrname, "
-            lcQueryString = lcQueryString & " tblidbisourcebr.cRegioncode as cRegioncode, tblidbiregion.cRegionname as cRegionname, "
-            lcQueryString = lcQueryString & " tblidbisourcebr.cCityCode as cCityCode, tblidbicity.cCityname as cCityName, "
+            lcQueryString = lcQueryString & " tblidbisourcebr.cRegioncode as cRegioncode, tblNorbenoRegion.cRegionname as cRegionname, "
+            lcQueryString = lcQueryString & " tblidbisourcebr.cCityCode as cCityCode, tblNorbenoCity.cCityname as cCityName, "
             lcQueryString = lcQueryString & " tblidbisourcebr.cAddress1 as cAddress1, tblidbisourcebr.cAddress2 as cAddress2, "
             lcQueryString = lcQueryString & " tblidbisourcebr.cAddress3 as cAddress3, tblidbisourcebr.cCountry As cCountry, "
             lcQueryString = lcQueryString & " tblidbisourcebr.cState as CSTATE, tblidbisourcebr.cCity as CCITY, tblidbisourcebr.cPin as cPin,"
             lcQueryString = lcQueryString & " tblidbisourcebr.cPhonenumber as cPhonenumber, tblidbisourcebr.cFaxnumber as cFaxnumber, "
             lcQueryString = lcQueryString & " tblidbisourcebr.cContactPerson as cContactPerson From tblidbisourcebr tblidbisourcebr, "
-            lcQueryString = lcQueryString & " tblNorbenoRegion tblNorbenoRegion, tblNorbenoCity tblNorbenoCity Where tblNorbenoSourcebr.cRegioncode = tblNorbenoRegion.cRegioncode(+) "
+            lcQueryString = lcQueryString & " tblNorbenoRegion tblNorbenoRegion, tblNorbenoCity tblNorbenoCity Where tblidbisourcebr.cRegioncode = tblNorbenoRegion.cRegioncode(+) "
             ' Single quotes are doubled so the code can sit inside the SQL string literal.
             lcQueryString = lcQueryString & " and tblidbisourcebr.cCityCode = tblNorbenoCity.cCityCode(+) and tblidbisourcebr.cSbrcode = '" & Lcstr.Trim().Replace("'", "''") & "' "
 
@@ -366,7 +366,7 @@ Public Class frmidbisourcebrmast
             If .pcBrowRetString = String.Empty Then
                 Exit Sub
             Else
-                Call DisplayRecords(lobrowse.pcBrowRetString())
+                Call DisplayRecords(lobrowse.pcBrowRetString)
                 ' This keeps the navigator's counter on the record just shown.
                 DNFillDisplay.Position = .pnNetPosition
             End If
