@@ -130,8 +130,34 @@ BEGIN
           trim(iccitycode)]);
 END $$;
 
+CREATE TABLE zensatro.tblidbidst (
+  cdstcode varchar(10) PRIMARY KEY,
+  cdstname varchar(50) NOT NULL,
+  cbranchcode varchar(10), cregioncode varchar(10), ccitycode varchar(5),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  ccity varchar(50), cstate varchar(50), cpin varchar(10), ccountry varchar(50),
+  cphonenumber varchar(30), cfaxnumber varchar(30), cmobilenumber varchar(30), csendsms varchar(1),
+  cemailaddress varchar(100), ccontactperson varchar(50));
+
+CREATE PROCEDURE zensatro.sp_idbidst(OUT oresult varchar, IN iuact varchar, IN icdstcode varchar, IN icdstname varchar,
+  IN icbranchcode varchar, IN icregioncode varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar,
+  IN iccity varchar, IN icstate varchar, IN icpin varchar, IN iccountry varchar, IN icphonenumber varchar,
+  IN icfaxnumber varchar, IN icmobilenumber varchar, IN icsendsms varchar, IN icemailaddress varchar,
+  IN iccontactperson varchar, IN iccitycode varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbidst', 'cdstcode', iuact, trim(icdstcode),
+    ARRAY['cdstname', 'cbranchcode', 'cregioncode', 'caddress1', 'caddress2', 'caddress3', 'ccity', 'cstate', 'cpin',
+          'ccountry', 'cphonenumber', 'cfaxnumber', 'cmobilenumber', 'csendsms', 'cemailaddress', 'ccontactperson', 'ccitycode'],
+    ARRAY[trim(icdstname), trim(icbranchcode), trim(icregioncode), trim(icaddress1), trim(icaddress2), trim(icaddress3),
+          trim(iccity), trim(icstate), trim(icpin), trim(iccountry), trim(icphonenumber), trim(icfaxnumber),
+          trim(icmobilenumber), trim(icsendsms), trim(icemailaddress), trim(iccontactperson), trim(iccitycode)]);
+END $$;
+
 -- The regions the city master's region look-up offers.
 INSERT INTO zensatro.tblidbiregion (cregioncode, cregionname) VALUES ('NR', 'NORTH REGION'), ('WR', 'WEST REGION');
 -- A city and a state for the source branch master's look-ups.
 INSERT INTO zensatro.tblnorbenocity (ccitycode, ccityname, cregioncode) VALUES ('PNJ', 'PANAJI', 'WR');
 INSERT INTO zensatro.tblnorbenostate (cstatecode, cstatename) VALUES ('GA', 'GOA');
+-- A source branch for the DST master's branch look-up.
+INSERT INTO zensatro.tblidbisourcebr (csbrcode, csbrname, cregioncode, ccitycode) VALUES ('SBR', 'PANAJI', 'WR', 'PNJ');

@@ -39,13 +39,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoDSA.Enabled = False
     End Sub
 
-    Private Sub mnuNorbenoDST_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDST.ItemClick
-        MainformDisplay()
-        frmidbidstmast.MdiParent = Me
-        frmidbidstmast.Show()
-        Me.mnuNorbenoDST.Enabled = False
-    End Sub
-
     Private Sub mnuidbisourcebankbranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebankbranch.ItemClick
         MainformDisplay()
         frmidbisourcebkbrmast.MdiParent = Me

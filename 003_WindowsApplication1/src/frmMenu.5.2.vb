@@ -357,4 +357,11 @@ Partial Public Class frmMenu
         Me.mnuidbisourcebranch.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoDST_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDST.ItemClick
+        MainformDisplay()
+        frmidbidstmast.MdiParent = Me
+        frmidbidstmast.Show()
+        Me.mnuNorbenoDST.Enabled = False
+    End Sub
+
 End Class

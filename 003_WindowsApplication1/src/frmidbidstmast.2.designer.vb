@@ -1,6 +1,16 @@
 Partial Class frmidbidstmast
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents leBranchCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtRegionName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leRegionCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtCityDescription As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leCityCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
+    Friend WithEvents leStateMast As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leCityMast As DevExpress.XtraEditors.LookUpEdit
+
     Friend WithEvents GrpContactDetails As DevExpress.XtraEditors.GroupControl
 
     Friend WithEvents chkSendSMS As DevExpress.XtraEditors.CheckEdit

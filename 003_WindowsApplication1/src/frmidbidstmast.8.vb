@@ -12,18 +12,18 @@ Partial Public Class frmidbidstmast
     Private mCucat As String
 
     ''' <summary>
-    ''' One event per toolbar action lets a subscriber react to add, edit, delete, refresh, save,
-    ''' browse, find, export and exit without touching the form's internals.
+    ''' One event per toolbar action (add, edit, delete, refresh, save, browse, find, export, exit): the form's own
+    ''' toolbar raises them and its own handlers take them, so they are as private as their delegate types.
     ''' </summary>
-    Public Event frmAdd As frmAddEventHandler
-    Public Event frmEdit As frmEditEventHandler
-    Public Event frmDelete As frmDeleteEventHandler
-    Public Event frmRefresh As frmRefreshEventHandler
-    Public Event frmSave As frmSaveEventHandler
-    Public Event frmBrowse As frmBrowseEventHandler
-    Public Event frmFind As frmFindEventHandler
-    Public Event frmExcel As frmExcelEventHandler
-    Public Event frmExit As frmExitEventHandler
+    Private Event frmAdd As frmAddEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmFind As frmFindEventHandler
+    Private Event frmExcel As frmExcelEventHandler
+    Private Event frmExit As frmExitEventHandler
 
     ''' <summary>
     ''' Starts as False, as every Boolean field does, until code sets it.

@@ -995,9 +995,14 @@ Namespace DevExpress.XtraEditors
         End Function
     End Class
 
+    ''' <summary>The base of the check editors, as screens name it in casts.</summary>
+    Public Class BaseCheckEdit
+        Inherits BaseEdit
+    End Class
+
     ''' <summary>A check box editor; EditValue is Properties.ValueChecked or ValueUnchecked.</summary>
     Public Class CheckEdit
-        Inherits BaseEdit
+        Inherits BaseCheckEdit
         Private ReadOnly _box As New CheckBox With {.AutoSize = False}
         Private _syncing As Boolean
         Public Event CheckedChanged As EventHandler

@@ -19,6 +19,7 @@ Public Class IdbiMastersTests
     <InlineData("mnuNorbenoCity", "frmidbicitymast", "ctxtNORBENOCityCode", "ctxtNORBENOCityName", "tblnorbenocity", "ccitycode", "ccityname", "PUN", "NSK", "Pune", "Nashik", "Poona", "leNORBENORegionCode=WR")>
     <InlineData("mnuNorbenoProfile", "frmidbiprofilemast", "ctxtProfileID", "ctxtProfileName", "tblidbiprofile", "cprofileid", "cprofilename", "P1", "P2", "Salaried", "Business", "Salary")>
     <InlineData("mnuidbisourcebranch", "frmidbisourcebrmast", "ctxtSbrCode", "ctxtSbrname", "tblidbisourcebr", "csbrcode", "csbrname", "BR1", "BR2", "Panaji", "Margao", "Mapusa", "leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Church Square;ctxtPinCode=403001;ctxtCountry=India")>
+    <InlineData("mnuNorbenoDST", "frmidbidstmast", "ctxtDSTCode", "ctxtDSTName", "tblidbidst", "cdstcode", "cdstname", "DS1", "DS2", "Kamat", "Naik", "Kamath", "leBranchCode=SBR;leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Miramar;ctxtPinCode=403001;ctxtCountry=India;ctxtMobileNumber=9822000000")>
     <InlineData("mnuNorbenoState", "frmNORBENOStateMast", "ctxtStateCode", "ctxtStateName", "tblnorbenostate", "cstatecode", "cstatename", "MH", "GJ", "Maharashtra", "Gujarat", "Mumbai")>
     Public Sub MasterAddsFindsModifiesAndDeletesThroughItsToolbar(item As String, screenName As String, codeBox As String, nameBox As String, table As String,
                                                                  codeColumn As String, nameColumn As String, first As String, second As String,
