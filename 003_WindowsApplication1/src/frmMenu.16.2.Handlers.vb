@@ -358,10 +358,4 @@ Partial Public Class frmMenu
         FrmMailMergeMaster.Show()
     End Sub
 
-    Private Sub mnuUTISuspensionMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTISuspensionMaster.ItemClick
-        frmUTISuspensionMaster.MdiParent = Me
-        frmUTISuspensionMaster.Show()
-        mnuUTISuspensionMaster.Enabled = False
-    End Sub
-
 End Class

@@ -143,27 +143,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoTeamLeaderAgent.Enabled = False
     End Sub
 
-    Private Sub mnuuticitymast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuuticitymast.ItemClick
-        MainformDisplay()
-        frmUtiCityMast.MdiParent = Me
-        frmUtiCityMast.Show()
-        Me.mnuuticitymast.Enabled = False
-    End Sub
-
-    Private Sub mnuutistatemaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutistatemaster.ItemClick
-        MainformDisplay()
-        frmUtiStateMast.MdiParent = Me
-        frmUtiStateMast.Show()
-        Me.mnuutistatemaster.Enabled = False
-    End Sub
-
-    Private Sub mnuuticountrymaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuuticountrymaster.ItemClick
-        MainformDisplay()
-        frmUtiCountryMast.MdiParent = Me
-        frmUtiCountryMast.Show()
-        Me.mnuuticountrymaster.Enabled = False
-    End Sub
-
     Private Sub mnuNorbenoTeamleaderdst_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamleaderdst.ItemClick
         MainformDisplay()
         frmidbiteamleaderdstmast.MdiParent = Me
@@ -183,13 +162,6 @@ Partial Public Class frmMenu
         frmidbidealermast.MdiParent = Me
         frmidbidealermast.Show()
         Me.mnuNorbenoDealer.Enabled = False
-    End Sub
-
-    Private Sub mnuutioccupation_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutioccupation.ItemClick
-        MainformDisplay()
-        frmUtiOccuMast.MdiParent = Me
-        frmUtiOccuMast.Show()
-        Me.mnuutioccupation.Enabled = False
     End Sub
 
     Private Sub mnuNorbenoState_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoState.ItemClick

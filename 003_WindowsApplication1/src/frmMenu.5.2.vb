@@ -315,4 +315,32 @@ Partial Public Class frmMenu
         Me.mnCompany.Enabled = False
     End Sub
 
+    Private Sub mnuuticitymast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuuticitymast.ItemClick
+        MainformDisplay()
+        frmUtiCityMast.MdiParent = Me
+        frmUtiCityMast.Show()
+        Me.mnuuticitymast.Enabled = False
+    End Sub
+
+    Private Sub mnuutistatemaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutistatemaster.ItemClick
+        MainformDisplay()
+        frmUtiStateMast.MdiParent = Me
+        frmUtiStateMast.Show()
+        Me.mnuutistatemaster.Enabled = False
+    End Sub
+
+    Private Sub mnuuticountrymaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuuticountrymaster.ItemClick
+        MainformDisplay()
+        frmUtiCountryMast.MdiParent = Me
+        frmUtiCountryMast.Show()
+        Me.mnuuticountrymaster.Enabled = False
+    End Sub
+
+    Private Sub mnuutioccupation_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutioccupation.ItemClick
+        MainformDisplay()
+        frmUtiOccuMast.MdiParent = Me
+        frmUtiOccuMast.Show()
+        Me.mnuutioccupation.Enabled = False
+    End Sub
+
 End Class

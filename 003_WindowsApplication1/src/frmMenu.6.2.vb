@@ -112,4 +112,18 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuutibank_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuutibank.ItemClick
+        MainformDisplay()
+        frmUtiBankMast.MdiParent = Me
+        frmUtiBankMast.Show()
+        mnuutibank.Enabled = False
+    End Sub
+
+    Private Sub mnuutitaxsubstatus_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuutitaxsubstatus.ItemClick
+        MainformDisplay()
+        frmUtiTaxStMast.MdiParent = Me
+        frmUtiTaxStMast.Show()
+        mnuutitaxsubstatus.Enabled = False
+    End Sub
+
 End Class

@@ -669,7 +669,7 @@ Public Class frmUtiOccuMast
 
     End Sub
 
-    Private Sub ctxtOccupationName_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtOccupationName.Validating
+    Private Sub ctxtOccupationName_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxtOccupationName.Validating
         If IsExiting Then Exit Sub
         ' The checks are skipped while exiting or refreshing, so those actions are not held up by
         ' an empty name.

@@ -87,7 +87,7 @@ Public Class frmUtiTaxStMast
             End If
             ' Fields stay disabled until Add or Edit enables them.
             moLdcommFunc.LD_EnableChange(Me, False)
-            For Each mnu In brMainMenu.Items
+            For Each mnu As Object In brMainMenu.Items
                 ' Option Compare Text makes these name comparisons case-insensitive.
                 If mnu.name() = "Save" Then
                     mnu.enabled() = False
@@ -208,7 +208,7 @@ Public Class frmUtiTaxStMast
         mCucat = "I"
         moLdcommFunc.LD_EnableChange(Me, True)
         moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
-        For Each mnu In brMainMenu.Items
+        For Each mnu As Object In brMainMenu.Items
             ' Refresh and Exit are disabled while editing, so the user must leave through Save.
             If mnu.name() = "Refresh" Or mnu.name() = "Exit" Then
                 mnu.enabled() = False
@@ -312,7 +312,7 @@ Public Class frmUtiTaxStMast
             mCucat = "U"
             moLdcommFunc.LD_EnableChange(Me, True)
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Edit")
-            For Each mnu In brMainMenu.Items
+            For Each mnu As Object In brMainMenu.Items
                 If mnu.name() = "Refresh" Or mnu.name() = "Exit" Then
                     mnu.enabled() = False
                 End If
@@ -349,7 +349,7 @@ Public Class frmUtiTaxStMast
             moLdcommFunc.LD_ClearControls(Me)
             moLdcommFunc.LD_EnableChange(Me, False)
 
-            For Each mnu In brMainMenu.Items
+            For Each mnu As Object In brMainMenu.Items
                 If mnu.name() = "Save" Then
                     mnu.enabled() = False
                 Else
@@ -469,7 +469,7 @@ Public Class frmUtiTaxStMast
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
             moLdcommFunc.LD_EnableChange(Me, False)
-            For Each mnu In brMainMenu.Items
+            For Each mnu As Object In brMainMenu.Items
                 If (mnu.name = "Save") Then
                     mnu.enabled = False
                 Else

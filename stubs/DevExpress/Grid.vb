@@ -263,6 +263,7 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property AllowIncrementalSearch As Boolean = True
         Public Property Printable As DefaultBoolean
         Public Property TabStop As Boolean = True
+        Public Property AllowMerge As DefaultBoolean
     End Class
 
     Public Enum FilterPopupMode
