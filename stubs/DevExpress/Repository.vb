@@ -218,7 +218,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function GetDisplayText(value As Object) As String
             If Mask.UseMaskAsDisplayFormat AndAlso Mask.MaskType = MaskType.Numeric AndAlso value IsNot Nothing AndAlso Not TypeOf value Is DBNull AndAlso String.IsNullOrEmpty(DisplayFormat.FormatString) Then
                 Dim d As Decimal
-                If Decimal.TryParse(Convert.ToString(value), d) Then Return d.ToString(Mask.EditMask)
+                ' A mask that is no .NET number format (regular-expression or "9" digit masks) shows the number as it is.
+                If Decimal.TryParse(Convert.ToString(value), d) Then Return If(Mask.EditMask.IndexOfAny("9[]{}()|*?^$".ToCharArray()) >= 0, d.ToString(), d.ToString(Mask.EditMask))
             End If
             Return MyBase.GetDisplayText(value)
         End Function

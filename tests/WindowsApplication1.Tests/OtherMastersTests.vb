@@ -11,7 +11,7 @@ Public Class OtherMastersTests
     ''' Logs in as frmLogin does (a Branch login as frmMenu's relogin brings its type, through gLoginType) and gives
     ''' frmMenu, the default instance the screens name.
     ''' </summary>
-    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
+    Friend Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             LoginTests.Answering(Sub()
@@ -93,37 +93,37 @@ Public Class OtherMastersTests
         Next
     End Function
 
-    Private Shared Function Member(screen As Form, name As String) As Object
+    Friend Shared Function Member(screen As Form, name As String) As Object
         Return screen.GetType().GetProperty(name, Any).GetValue(screen)
     End Function
 
-    Private Shared Function Buttons(screen As Form) As IEnumerable(Of DevExpress.XtraBars.BarItem)
+    Friend Shared Function Buttons(screen As Form) As IEnumerable(Of DevExpress.XtraBars.BarItem)
         Dim bar = CType(screen.GetType().GetProperties(Any).First(Function(p) p.PropertyType Is GetType(DevExpress.XtraBars.BarManager)).GetValue(screen), DevExpress.XtraBars.BarManager)
         Return bar.Items.Cast(Of DevExpress.XtraBars.BarItem)()
     End Function
 
-    Private Shared Function HasButton(screen As Form, button As String) As Boolean
+    Friend Shared Function HasButton(screen As Form, button As String) As Boolean
         Return Buttons(screen).Any(Function(i) i.Name = button)
     End Function
 
     ''' <summary>Clicks the screen's toolbar button of that name (Add, Edit, Delete, Save, Browse, Exit, ...).</summary>
-    Private Shared Function Click(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
+    Friend Shared Function Click(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
         Dim item = Buttons(screen).Single(Function(i) i.Name = button)
         Assert.True(item.Enabled, button & " is disabled")
         Return Doing(Sub() item.PerformClick(), answer, pick)
     End Function
 
-    Private Shared Sub Type(screen As Form, field As String, text As String)
+    Friend Shared Sub Type(screen As Form, field As String, text As String)
         Dim box As Control = Member(screen, field)
         box.Text = text
     End Sub
 
-    Private Shared Function Rows(sql As String) As DataTable
+    Friend Shared Function Rows(sql As String) As DataTable
         Return Program.GetType("WindowsApplication1.generalmodule").GetMethod("GetDataTable", {GetType(String)}).Invoke(Nothing, {sql})
     End Function
 
     ''' <summary>Opens the screen from its menu item as the user does; gives the screen and the menu item.</summary>
-    Private Shared Function Opened(item As String, screenName As String, Optional branch As Boolean = False) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
+    Friend Shared Function Opened(item As String, screenName As String, Optional branch As Boolean = False) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
         Dim menu = LoggedInMenu(branch)
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
         Doing(Sub() button.PerformClick())
@@ -131,7 +131,7 @@ Public Class OtherMastersTests
     End Function
 
     ''' <summary>Closes what a test left open, so the next test opens its screen afresh.</summary>
-    Private Shared Sub Leave(opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem))
+    Friend Shared Sub Leave(opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem))
         opened.Screen.Dispose()
         opened.Button.Enabled = True
     End Sub

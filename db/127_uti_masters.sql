@@ -1,0 +1,128 @@
+-- UTI masters (client screen group B-IDBI-UTI-masters, the UTI part): the tables the screens read and the
+-- procedures their Save and Delete and the bulk master picker (frmAddBulkMasters) call. Each procedure takes the
+-- screen's arguments in the screen's order: the result text first (OUT: "99" and a message when done, "98Error..."
+-- with the reason otherwise), then the mode ("I" add, "U" edit, "D" delete) and the record's fields.
+-- The names a master's name must be one of (the F2 help lists those not yet taken) are the L&D and KRA lookups.
+
+CREATE TABLE zensatro.tblutibankmast (nbankcode numeric(6) PRIMARY KEY, cbankname varchar(100) NOT NULL);
+CREATE TABLE zensatro.tbluticitymast (ncitycode numeric(6) PRIMARY KEY, ccityname varchar(100) NOT NULL);
+CREATE TABLE zensatro.tbluticountrymast (ncountrycode numeric(6) PRIMARY KEY, ccountryname varchar(100) NOT NULL);
+CREATE TABLE zensatro.tblutioccupationmast (noccupationcode numeric(6) PRIMARY KEY, coccupationname varchar(100) NOT NULL);
+CREATE TABLE zensatro.tblutistatemast (nstatecode numeric(6) PRIMARY KEY, cstatename varchar(100) NOT NULL);
+CREATE TABLE zensatro.tblutitaxstatusmast (ntaxstatuscode numeric(6) PRIMARY KEY, ctaxstatusname varchar(100) NOT NULL,
+  cpersonalstatuscode varchar(10));
+CREATE TABLE zensatro.tblutisuspension (csuspensioncode varchar(10) PRIMARY KEY, creason varchar(100) NOT NULL,
+  cactive char(1));
+-- The city master's check that a code is free names the city table tblUticitymaster.
+CREATE VIEW zensatro.tbluticitymaster AS SELECT * FROM zensatro.tbluticitymast;
+
+-- The lookups the names come from: the L&D bank accounts and client categories, the KRA states, the CDSL occupations.
+CREATE TABLE zensatro.bankaccts (fibsacct varchar(100) PRIMARY KEY);
+INSERT INTO zensatro.bankaccts (fibsacct) VALUES ('HDFC'), ('AXIS'), ('CANARA');
+CREATE TABLE zensatro.tbllducccategory (cucccategorycode varchar(10) PRIMARY KEY, cucccategorydesc varchar(100));
+INSERT INTO zensatro.tbllducccategory (cucccategorycode, cucccategorydesc) VALUES ('01', 'INDIVIDUAL'), ('02', 'PARTNERSHIP'), ('03', 'HUF');
+CREATE TABLE zensatro.tblccmkrastates (cstatecode varchar(10) PRIMARY KEY, cstatedesc varchar(100));
+INSERT INTO zensatro.tblccmkrastates (cstatecode, cstatedesc) VALUES ('027', 'MAHARASHTRA'), ('029', 'KARNATAKA'), ('030', 'GOA');
+INSERT INTO zensatro.tblccmkracountry (ccountrycode, ccountrydesc) VALUES ('US', 'United States'), ('SG', 'Singapore'), ('JP', 'Japan');
+INSERT INTO zensatro.tblcitylookup (ccity) VALUES ('CHENNAI'), ('PUNE');
+CREATE TABLE dpcdsl.tblcustomeroccupationlookup (ncustomeroccupation numeric, ccustomeroccupationtype varchar(50));
+INSERT INTO dpcdsl.tblcustomeroccupationlookup (ncustomeroccupation, ccustomeroccupationtype) VALUES
+(1, 'SERVICE'), (2, 'BUSINESS'), (3, 'PROFESSIONAL'), (4, 'STUDENT');
+
+-- One numbered UTI master: add (the next code when the bulk picker leaves it empty), change or delete the row whose
+-- code is p_code; a name is held once.
+CREATE FUNCTION zensatro.save_uti_master(p_table text, p_codecol text, p_namecol text, p_uact varchar,
+                                         p_code varchar, p_name varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE n integer; c numeric;
+BEGIN
+  c := nullif(trim(coalesce(p_code, '')), '')::numeric;
+  IF upper(p_uact) = 'I' THEN
+    IF c IS NULL THEN
+      EXECUTE format('SELECT coalesce(max(%I), 0) + 1 FROM zensatro.%I', p_codecol, p_table) INTO c;
+    END IF;
+    EXECUTE format('SELECT count(*) FROM zensatro.%I WHERE %I = $1', p_table, p_codecol) INTO n USING c;
+    IF n > 0 THEN RETURN '98Error: the code ' || c || ' already exists'; END IF;
+    EXECUTE format('SELECT count(*) FROM zensatro.%I WHERE upper(trim(%I)) = upper(trim($1))', p_table, p_namecol) INTO n USING p_name;
+    IF n > 0 THEN RETURN '98Error: the name ' || p_name || ' already exists'; END IF;
+    EXECUTE format('INSERT INTO zensatro.%I (%I, %I) VALUES ($1, $2)', p_table, p_codecol, p_namecol) USING c, trim(p_name);
+    RETURN '99Record Saved Successfully';
+  END IF;
+  IF c IS NULL THEN RETURN '98Error: the code is empty'; END IF;
+  IF upper(p_uact) = 'U' THEN
+    EXECUTE format('UPDATE zensatro.%I SET %I = $2 WHERE %I = $1', p_table, p_namecol, p_codecol) USING c, trim(p_name);
+  ELSIF upper(p_uact) = 'D' THEN
+    EXECUTE format('DELETE FROM zensatro.%I WHERE %I = $1', p_table, p_codecol) USING c;
+  ELSE
+    RETURN '98Error: unknown mode ' || coalesce(p_uact, '');
+  END IF;
+  GET DIAGNOSTICS n = ROW_COUNT;
+  IF n = 0 THEN RETURN '98Error: the code ' || c || ' does not exist'; END IF;
+  RETURN CASE WHEN upper(p_uact) = 'U' THEN '99Record Updated Successfully' ELSE '99Record Deleted Successfully' END;
+END $$;
+
+CREATE PROCEDURE zensatro.sp_utibankmast(OUT oresult varchar, IN iuact varchar, IN icbankcode varchar, IN icbankname varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_uti_master('tblutibankmast', 'nbankcode', 'cbankname', iuact, icbankcode, icbankname);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_uticitymast(OUT oresult varchar, IN iuact varchar, IN incitycode varchar, IN iccityname varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_uti_master('tbluticitymast', 'ncitycode', 'ccityname', iuact, incitycode, iccityname);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_uticountrymast(OUT oresult varchar, IN iuact varchar, IN incountrycode varchar, IN iccountryname varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_uti_master('tbluticountrymast', 'ncountrycode', 'ccountryname', iuact, incountrycode, iccountryname);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_utioccupationmast(OUT oresult varchar, IN iuact varchar, IN inoccupationcode varchar, IN icoccupationname varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_uti_master('tblutioccupationmast', 'noccupationcode', 'coccupationname', iuact, inoccupationcode, icoccupationname);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_utistatemast(OUT oresult varchar, IN iuact varchar, IN instatecode varchar, IN icstatename varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_uti_master('tblutistatemast', 'nstatecode', 'cstatename', iuact, instatecode, icstatename);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_utitaxstatusmast(OUT oresult varchar, IN iuact varchar, IN intaxstatuscode varchar,
+                                              IN ictaxstatusname varchar, IN icpersonalstatuscode varchar)
+LANGUAGE plpgsql AS $$
+DECLARE c numeric;
+BEGIN
+  oresult := zensatro.save_uti_master('tblutitaxstatusmast', 'ntaxstatuscode', 'ctaxstatusname', iuact, intaxstatuscode, ictaxstatusname);
+  IF left(oresult, 2) = '99' AND upper(iuact) IN ('I', 'U') THEN
+    c := nullif(trim(coalesce(intaxstatuscode, '')), '')::numeric;
+    UPDATE zensatro.tblutitaxstatusmast SET cpersonalstatuscode = icpersonalstatuscode
+     WHERE ntaxstatuscode = coalesce(c, (SELECT max(ntaxstatuscode) FROM zensatro.tblutitaxstatusmast));
+  END IF;
+END $$;
+
+CREATE PROCEDURE zensatro.sp_utisuspensionmaster(OUT oresult varchar, IN iuact varchar, IN icsuspensioncode varchar,
+                                                 IN icreason varchar, IN icactive varchar)
+LANGUAGE plpgsql AS $$
+DECLARE n integer;
+BEGIN
+  IF trim(coalesce(icsuspensioncode, '')) = '' THEN oresult := '98Error: the code is empty'; RETURN; END IF;
+  IF upper(iuact) = 'I' THEN
+    SELECT count(*) INTO n FROM zensatro.tblutisuspension WHERE trim(csuspensioncode) = trim(icsuspensioncode);
+    IF n > 0 THEN oresult := '98Error: the code ' || icsuspensioncode || ' already exists'; RETURN; END IF;
+    INSERT INTO zensatro.tblutisuspension (csuspensioncode, creason, cactive) VALUES (trim(icsuspensioncode), icreason, icactive);
+    oresult := '99Record Saved Successfully'; RETURN;
+  ELSIF upper(iuact) = 'U' THEN
+    UPDATE zensatro.tblutisuspension SET creason = icreason, cactive = icactive WHERE trim(csuspensioncode) = trim(icsuspensioncode);
+  ELSIF upper(iuact) = 'D' THEN
+    DELETE FROM zensatro.tblutisuspension WHERE trim(csuspensioncode) = trim(icsuspensioncode);
+  ELSE
+    oresult := '98Error: unknown mode ' || coalesce(iuact, ''); RETURN;
+  END IF;
+  GET DIAGNOSTICS n = ROW_COUNT;
+  IF n = 0 THEN oresult := '98Error: the code ' || icsuspensioncode || ' does not exist'; RETURN; END IF;
+  oresult := CASE WHEN upper(iuact) = 'U' THEN '99Record Updated Successfully' ELSE '99Record Deleted Successfully' END;
+END $$;
