@@ -126,3 +126,12 @@ BEGIN
   IF n = 0 THEN oresult := '98Error: the code ' || icsuspensioncode || ' does not exist'; RETURN; END IF;
   oresult := CASE WHEN upper(iuact) = 'U' THEN '99Record Updated Successfully' ELSE '99Record Deleted Successfully' END;
 END $$;
+
+-- SIP details (frmSIPclientDetails): a new plan takes its reference number from SEQREFNUMBER; Browse and Find list
+-- the saved plans.
+CREATE SEQUENCE zensatro.seqrefnumber;
+CREATE TABLE zensatro.tblsipclientdet (
+  ncommonclientnumber numeric, nsiprefno numeric NOT NULL, cucccode varchar(20), csipstatus varchar(20),
+  cclientname varchar(100), cbranchname varchar(60), cbranchregion varchar(60), dperiodfrom date, dperiodto date,
+  ctriggerdate varchar(5), cfrequency varchar(20), cauthremark varchar(100), cauthuser varchar(30), ntenure numeric,
+  cscripcode varchar(20), cscripname varchar(100), nquantity numeric);

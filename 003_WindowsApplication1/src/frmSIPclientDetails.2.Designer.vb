@@ -1,6 +1,8 @@
 Partial Class frmSIPclientDetails
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private components As System.ComponentModel.IContainer
+
     Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl

@@ -413,12 +413,6 @@ Partial Public Class frmMenu
         mnuImpStampDutyDetails.Enabled = False
     End Sub
 
-    Private Sub mnuSIPclientDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSIPclientDetails.ItemClick
-        frmSIPclientDetails.MdiParent = Me
-        frmSIPclientDetails.Show()
-        mnuSIPclientDetails.Enabled = False
-    End Sub
-
     Private Sub mnuSSLClientDetailsExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSSLClientDetailsExport.ItemClick
         Dim pnAction As String = "SSLCLIENTEXPORT"
         Dim pnReason As String = ""

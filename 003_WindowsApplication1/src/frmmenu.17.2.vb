@@ -104,4 +104,11 @@ Partial Public Class frmMenu
         FrmEmailSending.Show()
         mnuDailyEmailDetails.Enabled = False
     End Sub
+
+    Private Sub mnuSIPclientDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSIPclientDetails.ItemClick
+        frmSIPclientDetails.MdiParent = Me
+        frmSIPclientDetails.Show()
+        mnuSIPclientDetails.Enabled = False
+    End Sub
+
 End Class

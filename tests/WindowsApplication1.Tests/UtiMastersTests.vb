@@ -59,4 +59,59 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
+
+    <Fact>
+    Public Sub EmptyCodeShowsTheScreensOwnMessage()
+        Dim opened = Masters.Opened("mnuutibank", "frmUtiBankMast")
+        Try
+            Masters.Click(opened.Screen, "Add")
+            ' The user leaves the code empty and goes on to the name (the code box takes the focus back, and the
+            ' empty name left behind is told next).
+            Dim shown = Masters.Doing(Sub() CType(Masters.Member(opened.Screen, "ctxtBankName"), Control).Focus(), DialogResult.OK)
+            Assert.Equal("Master Code Cannot be Blank", shown.First())
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>On a Branch login the UTI state master adds, finds and deletes a state through the service's host.</summary>
+    <Fact>
+    Public Sub BranchLoginSavesFindsAndDeletesThroughTheService()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = Masters.Opened("mnuutistatemaster", "frmUtiStateMast", branch:=True)
+                Dim screen = opened.Screen
+                Masters.Click(screen, "Add")
+                Masters.Type(screen, "ntxtStateCode", "21")
+                Masters.Type(screen, "ctxtStateName", "KARNATAKA")
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Masters.Click(screen, "Save"))
+                Assert.Equal("KARNATAKA", CStr(Masters.Rows("select cstatename from tblutistatemast where nstatecode = 21").Rows(0)(0)))
+
+                Masters.Click(screen, "Browse", pick:="21")
+                Assert.Equal("KARNATAKA", CStr(Masters.Member(screen, "ctxtStateName").Text))
+                Masters.Click(screen, "Delete")
+                Assert.Equal(0, Masters.Rows("select 1 from tblutistatemast where nstatecode = 21").Rows.Count)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then Masters.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>SIP details opens from its menu item; Add gives the new plan the next SIP reference number.</summary>
+    <Fact>
+    Public Sub SipDetailsOpensAndAddGivesTheNextReferenceNumber()
+        Dim opened = Masters.Opened("mnuSIPclientDetails", "frmSIPclientDetails")
+        Try
+            Dim before = CLng(Masters.Rows("select last_value + case when is_called then 1 else 0 end from zensatro.seqrefnumber").Rows(0)(0))
+            Masters.Click(opened.Screen, "Add")
+            Assert.Equal(CStr(before), CStr(Masters.Member(opened.Screen, "ctxtSIPrefno").Text))
+            Assert.Equal("Monthly", CStr(Masters.Member(opened.Screen, "ctxtFreqauncy").Text))
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
 End Class
