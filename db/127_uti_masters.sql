@@ -135,3 +135,49 @@ CREATE TABLE zensatro.tblsipclientdet (
   cclientname varchar(100), cbranchname varchar(60), cbranchregion varchar(60), dperiodfrom date, dperiodto date,
   ctriggerdate varchar(5), cfrequency varchar(20), cauthremark varchar(100), cauthuser varchar(30), ntenure numeric,
   cscripcode varchar(20), cscripname varchar(100), nquantity numeric);
+
+-- RM master (FrmutiRmmaster): the relationship managers, with the L&D branches and zones their look-ups list;
+-- the save takes the mode and the RM's fields (dates as dd-Mon-yyyy, empty when not given), the delete the same.
+CREATE TABLE zensatro.tblrmutimaster (
+  crmcode varchar(10) PRIMARY KEY, crmname varchar(100) NOT NULL, crmtype varchar(30), cpannumber varchar(10),
+  cbranchname varchar(20), czone varchar(20), cdepartment varchar(60), djoiningdate date, dreleiveddate date);
+CREATE TABLE zensatro.tblzonalmaster (czocode varchar(10) PRIMARY KEY, czoname varchar(60));
+INSERT INTO zensatro.tblzonalmaster (czocode, czoname) VALUES ('WEST', 'West Zone'), ('SOUTH', 'South Zone');
+
+CREATE PROCEDURE zensatro.sp_utirmmaster(OUT oresult varchar, IN icuact varchar, IN icrmcode varchar, IN icrmname varchar,
+  IN icrmtype varchar, IN icpannumber varchar, IN icbranchname varchar, IN iczone varchar, IN icdepartment varchar,
+  IN idjoiningdate varchar, IN idreleiveddate varchar)
+LANGUAGE plpgsql AS $$
+DECLARE n integer;
+BEGIN
+  IF trim(coalesce(icrmcode, '')) = '' THEN oresult := '98Error: the employee code is empty'; RETURN; END IF;
+  IF upper(icuact) = 'I' THEN
+    SELECT count(*) INTO n FROM zensatro.tblrmutimaster WHERE trim(crmcode) = trim(icrmcode);
+    IF n > 0 THEN oresult := '98Error: the employee code ' || icrmcode || ' already exists'; RETURN; END IF;
+    INSERT INTO zensatro.tblrmutimaster (crmcode, crmname, crmtype, cpannumber, cbranchname, czone, cdepartment, djoiningdate, dreleiveddate)
+    VALUES (trim(icrmcode), icrmname, icrmtype, icpannumber, icbranchname, iczone, icdepartment,
+            nullif(trim(idjoiningdate), '')::date, nullif(trim(idreleiveddate), '')::date);
+    oresult := '99Record Saved Successfully'; RETURN;
+  ELSIF upper(icuact) = 'U' THEN
+    UPDATE zensatro.tblrmutimaster SET crmname = icrmname, crmtype = icrmtype, cpannumber = icpannumber, cbranchname = icbranchname,
+           czone = iczone, cdepartment = icdepartment, djoiningdate = nullif(trim(idjoiningdate), '')::date,
+           dreleiveddate = nullif(trim(idreleiveddate), '')::date
+     WHERE trim(crmcode) = trim(icrmcode);
+  ELSIF upper(icuact) = 'D' THEN
+    DELETE FROM zensatro.tblrmutimaster WHERE trim(crmcode) = trim(icrmcode);
+  ELSE
+    oresult := '98Error: unknown mode ' || coalesce(icuact, ''); RETURN;
+  END IF;
+  GET DIAGNOSTICS n = ROW_COUNT;
+  IF n = 0 THEN oresult := '98Error: the employee code ' || icrmcode || ' does not exist'; RETURN; END IF;
+  oresult := CASE WHEN upper(icuact) = 'U' THEN '99Record Updated Successfully' ELSE '99Record Deleted Successfully' END;
+END $$;
+
+CREATE PROCEDURE zensatro.sp_dramenormmaster(OUT oresult varchar, IN icuact varchar, IN icrmcode varchar, IN icrmname varchar,
+  IN icrmtype varchar, IN icpannumber varchar, IN icbranchname varchar, IN iczone varchar, IN icdepartment varchar,
+  IN idjoiningdate varchar, IN idreleiveddate varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  CALL zensatro.sp_utirmmaster(oresult, icuact, icrmcode, icrmname, icrmtype, icpannumber, icbranchname, iczone, icdepartment,
+                               idjoiningdate, idreleiveddate);
+END $$;

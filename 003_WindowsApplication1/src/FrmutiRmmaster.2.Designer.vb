@@ -758,4 +758,52 @@ Partial Class FrmutiRmmaster
     End Sub
 
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents imgProductMaster As DevExpress.Utils.ImageCollection
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents GrpRMDetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LayoutControl2 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents CbZone As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents CbBranchcode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents dtxtRelievingdate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtxtJoiningDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ctxtDepartment As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtPANNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtEmployeeName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtEmployeeType As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtEmployeeCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GrConRmMaster As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GrVwRmMaster As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem1 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem2 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem3 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem4 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem5 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem6 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem7 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem8 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem9 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents DNFillDisplay As DevExpress.XtraEditors.DataNavigator
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
 End Class

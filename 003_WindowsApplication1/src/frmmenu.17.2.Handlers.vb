@@ -41,12 +41,6 @@ Partial Public Class frmMenu
         mnuInstitutionalClient.Enabled = False
     End Sub
 
-    Private Sub mnuUTIRMMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTIRMMaster.ItemClick
-        FrmutiRmmaster.MdiParent = Me
-        FrmutiRmmaster.Show()
-        mnuUTIRMMaster.Enabled = False
-    End Sub
-
     Private Sub mnuCddModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCddModification.ItemClick
         FrmCDDModification.MdiParent = Me
         FrmCDDModification.Show()

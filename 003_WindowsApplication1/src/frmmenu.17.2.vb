@@ -111,4 +111,10 @@ Partial Public Class frmMenu
         mnuSIPclientDetails.Enabled = False
     End Sub
 
+    Private Sub mnuUTIRMMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTIRMMaster.ItemClick
+        FrmutiRmmaster.MdiParent = Me
+        FrmutiRmmaster.Show()
+        mnuUTIRMMaster.Enabled = False
+    End Sub
+
 End Class

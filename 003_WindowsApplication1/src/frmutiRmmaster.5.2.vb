@@ -9,16 +9,16 @@ Partial Public Class FrmutiRmmaster
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Private Delegate Sub frmAddEventHandler()
-    Private Delegate Sub frmBrowseEventHandler()
-    Private Delegate Sub frmDeleteEventHandler()
-    Private Delegate Sub frmEditEventHandler()
-    Private Delegate Sub frmExcelEventHandler()
-    Private Delegate Sub frmExitEventHandler()
-    Private Delegate Sub frmFindEventHandler()
-    Private Delegate Sub frmPrintEventHandler()
-    Private Delegate Sub frmRefreshEventHandler()
-    Private Delegate Sub frmSaveEventHandler()
+    Public Delegate Sub frmAddEventHandler()
+    Public Delegate Sub frmBrowseEventHandler()
+    Public Delegate Sub frmDeleteEventHandler()
+    Public Delegate Sub frmEditEventHandler()
+    Public Delegate Sub frmExcelEventHandler()
+    Public Delegate Sub frmExitEventHandler()
+    Public Delegate Sub frmFindEventHandler()
+    Public Delegate Sub frmPrintEventHandler()
+    Public Delegate Sub frmRefreshEventHandler()
+    Public Delegate Sub frmSaveEventHandler()
 
     Private Sub ctxtEmployeeCode_Leave(sender As Object, e As EventArgs) Handles ctxtEmployeeCode.Leave
         ' Validation is skipped while IsExiting is set. This handler only refocuses the field and

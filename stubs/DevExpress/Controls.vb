@@ -204,6 +204,8 @@ Namespace DevExpress.XtraEditors
         End Sub
         ''' <summary>The frame the group is drawn with; the stand-in draws every style as its plain frame.</summary>
         Public Property GroupStyle As Global.DevExpress.Utils.GroupStyle
+        ''' <summary>Whether a disabled group is drawn greyed; the stand-in draws it as Windows does.</summary>
+        Public Property UseDisabledStatePainter As Boolean = True
     End Class
 
     ''' <summary>A push button.</summary>

@@ -114,4 +114,42 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The RM master through its toolbar: Add gives the next employee code, the RM is saved, found again with
+    ''' Browse, renamed and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub RmMasterAddsFindsModifiesAndDeletesThroughItsToolbar()
+        Dim opened = Masters.Opened("mnuUTIRMMaster", "FrmutiRmmaster")
+        Dim screen = opened.Screen
+        Try
+            Masters.Click(screen, "Add")
+            Assert.Equal("1", CStr(Masters.Member(screen, "ctxtEmployeeCode").Text))
+            Masters.Type(screen, "ctxtEmployeeName", "Asha")
+            Masters.Type(screen, "ctxtEmployeeType", "RM")
+            Masters.Type(screen, "ctxtPANNumber", "ABCDE1234F")
+            CType(Masters.Member(screen, "CbBranchcode"), DevExpress.XtraEditors.BaseEdit).EditValue = "HO"
+            CType(Masters.Member(screen, "CbZone"), DevExpress.XtraEditors.BaseEdit).EditValue = "WEST"
+            Masters.Type(screen, "ctxtDepartment", "Sales")
+            CType(Masters.Member(screen, "dtxtJoiningDate"), DevExpress.XtraEditors.BaseEdit).EditValue = New Date(2024, 4, 1)
+            CType(Masters.Member(screen, "dtxtRelievingdate"), DevExpress.XtraEditors.BaseEdit).EditValue = New Date(2026, 3, 31)
+            Dim saved = Masters.Click(screen, "Save")
+            Assert.True(saved.Any(Function(m) m.Contains("Saved")), String.Join("|", saved))
+            Assert.Equal("Asha", CStr(Masters.Rows("select crmname from tblrmutimaster where crmcode = '1'").Rows(0)(0)))
+
+            Masters.Click(screen, "Browse", pick:="1")
+            Assert.Equal("Asha", CStr(Masters.Member(screen, "ctxtEmployeeName").Text))
+            Masters.Click(screen, "Edit")
+            Masters.Type(screen, "ctxtEmployeeName", "Ravi")
+            Dim changed = Masters.Click(screen, "Save")
+            Assert.True(changed.Any(Function(m) m.Contains("Updated")), String.Join("|", changed))
+            Assert.Equal("Ravi", CStr(Masters.Rows("select crmname from tblrmutimaster where crmcode = '1'").Rows(0)(0)))
+
+            Masters.Click(screen, "Delete")
+            Assert.Equal(0, Masters.Rows("select 1 from tblrmutimaster where crmcode = '1'").Rows.Count)
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
 End Class
