@@ -104,4 +104,17 @@ Partial Public Class frmMenu
         FrmEmailSending.Show()
         mnuDailyEmailDetails.Enabled = False
     End Sub
+
+    Private Sub mnuSIPclientDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSIPclientDetails.ItemClick
+        frmSIPclientDetails.MdiParent = Me
+        frmSIPclientDetails.Show()
+        mnuSIPclientDetails.Enabled = False
+    End Sub
+
+    Private Sub mnuUTIRMMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTIRMMaster.ItemClick
+        FrmutiRmmaster.MdiParent = Me
+        FrmutiRmmaster.Show()
+        mnuUTIRMMaster.Enabled = False
+    End Sub
+
 End Class

@@ -11,7 +11,7 @@ Public Class OtherMastersTests
     ''' Logs in as frmLogin does (a Branch login as frmMenu's relogin brings its type, through gLoginType) and gives
     ''' frmMenu, the default instance the screens name.
     ''' </summary>
-    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
+    Friend Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             LoginTests.Answering(Sub()
