@@ -204,3 +204,69 @@ INSERT INTO zensatro.tblclupdateaudit (ntrannumber, ncommonclientnumber, cpcrreq
 (101, 1, 'PCR0001', 'S', 'D', 'CCMADMIN', current_date - 2 + time '15:00', '127.0.0.1'),
 (101, 1, 'PCR0001', 'D', 'V', 'CCMADMIN', current_date - 1 + time '11:00', '127.0.0.1'),
 (102, 2, 'PCR0002', ' ', 'A', 'CCMADMIN', current_date + time '09:30', '127.0.0.1');
+
+-- The common report's audit and log reports (frmRptAll's Refresh through clsReport): Re-KYC data updates, PAN
+-- verification, the clients' documents, the SMS and e-mail log, the user, group, profile, logon and inward audits.
+CREATE TABLE IF NOT EXISTS zensatro.tblreekycdata (nindex numeric, cbackofficecode varchar(4000), nrequestid numeric,
+    coption varchar(4000), cfieldname varchar(4000), cfieldvalue varchar(4000), ddate timestamp);
+CREATE TABLE IF NOT EXISTS zensatro.tblpanreturncodelookup (creturncode varchar(4000), cdescription varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblpanstatuscodelookup (cstatuscode varchar(4000), cdescription varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblpanverifydet (cpantitle varchar(4000), cfirstname varchar(4000),
+    cmiddlename varchar(4000), clastname varchar(4000), cpannumber varchar(4000), creturncode varchar(4000),
+    cstatuscode varchar(4000), cnameoncard varchar(4000), dlastupdatedate timestamp, dverifydate timestamp);
+ALTER TABLE zensatro.tblcmcldocimages ADD COLUMN IF NOT EXISTS cdocumentdescription varchar(4000),
+    ADD COLUMN IF NOT EXISTS dscandate date, ADD COLUMN IF NOT EXISTS cexporttype varchar(1),
+    ADD COLUMN IF NOT EXISTS nholder integer;
+CREATE TABLE IF NOT EXISTS zensatro.tblsmsemaillog (ncommonclientnumber numeric, csmsemailflag varchar(4000),
+    cemailmobile varchar(4000), nsmsprovider numeric, cmessagedesc varchar(4000), nsmsreturnstatus numeric,
+    dsentdate timestamp, csendbyuser varchar(4000), creturnmessage varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblutiuseraudit (cuserid varchar(4000), oldcusername varchar(4000),
+    newcusername varchar(4000), oldcloginstatus varchar(4000), newcloginstatus varchar(4000),
+    olddcreateddate timestamp, newdcreateddate timestamp, oldccreatedby varchar(4000), dmoddate timestamp,
+    cusername varchar(4000), cmachineip varchar(4000), oldcuserlevel varchar(4000), newcuserlevel varchar(4000),
+    oldcdepartment varchar(4000), newcdepartment varchar(4000), oldcgroupid varchar(4000), newcgroupid varchar(4000),
+    oldcuserlock varchar(4000), newcuserlock varchar(4000), oldcuserbranch varchar(4000), newcuserbranch varchar(4000),
+    oldcuserbankid varchar(4000), newcuserbankid varchar(4000), oldcuseremailid varchar(4000),
+    newcuseremailid varchar(4000), oldcuseridstatus varchar(4000), newcuseridstatus varchar(4000),
+    olddapproveddate timestamp, oldcapprovedby varchar(4000), oldcapproved varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblutigroupaudit (cgroupid varchar(4000), oldcmenurole varchar(4000),
+    newcmenurole varchar(4000), oldnmenuroleindex numeric, newnmenuroleindex numeric, dmoddate timestamp,
+    cusername varchar(4000), cmachineip varchar(4000), oldcapproved varchar(4000), newcapproved varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblutioraprofileaudit (cprofileid varchar(4000), oldcfaillogattempt varchar(4000),
+    newcfaillogattempt varchar(4000), oldcpwdlifetime varchar(4000), newcpwdlifetime varchar(4000),
+    oldcpwdreusetime varchar(4000), newcpwdreusetime varchar(4000), oldcpwdreusemax varchar(4000),
+    newcpwdreusemax varchar(4000), oldcpwdlocktime varchar(4000), newcpwdlocktime varchar(4000),
+    oldcpwdgracetime varchar(4000), newcpwdgracetime varchar(4000), oldnminpswlength numeric, newnminpswlength numeric,
+    oldcconcurrentsession varchar(4000), newcconcurrentsession varchar(4000), dmoddate timestamp,
+    cmachineip varchar(4000), cusername varchar(4000), oldcapproved varchar(4000), newcapproved varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblparameteraudit (oldcpswdalphanum varchar(4000), newcpswdalphanum varchar(4000),
+    oldcpswdupperlower varchar(4000), newcpswdupperlower varchar(4000), oldcpswdspecialchar varchar(4000),
+    newcpswdspecialchar varchar(4000), dmoddate timestamp, cmachineip varchar(4000), cusername varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblclientinwardaudit (nserialno numeric, cclientcode varchar(4000),
+    oldnentrymethod integer, newnentrymethod integer, oldcsendrecflag varchar(1), newcsendrecflag varchar(1),
+    newdstatusdate timestamp, olddentrydate timestamp, newdentrydate timestamp, dmoddate timestamp,
+    cusername varchar(4000));
+
+INSERT INTO zensatro.tblreekycdata (nindex, cbackofficecode, nrequestid, coption, cfieldname, cfieldvalue, ddate)
+VALUES (1, 'OWN0001', 501, 'M', 'MOBILE', '9800000011', now());
+INSERT INTO zensatro.tblpanreturncodelookup (creturncode, cdescription) VALUES ('1', 'SUCCESS');
+INSERT INTO zensatro.tblpanstatuscodelookup (cstatuscode, cdescription) VALUES ('E', 'EXISTING AND VALID');
+INSERT INTO zensatro.tblpanverifydet (cpantitle, cfirstname, cmiddlename, clastname, cpannumber, creturncode,
+    cstatuscode, cnameoncard, dlastupdatedate, dverifydate) VALUES
+('SHRI', 'VIKRAM', '', 'DESAI', 'ABCPD5678L', '1', 'E', 'VIKRAM DESAI', now(), now());
+INSERT INTO zensatro.tblcmcldocimages (ncommonclientnumber, cdocumentdescription, dscandate, cexporttype, nholder)
+VALUES (2, 'PAN CARD', now(), 'N', 1);
+INSERT INTO zensatro.tblsmsemaillog (ncommonclientnumber, csmsemailflag, cemailmobile, nsmsprovider, cmessagedesc,
+    nsmsreturnstatus, dsentdate, csendbyuser, creturnmessage) VALUES
+(1, 'S', '9800000001', 1, 'ACCOUNT OPENED', 0, now(), 'CCMADMIN', 'DELIVERED');
+INSERT INTO zensatro.tblutiuseraudit (cuserid, oldcusername, newcusername, oldcloginstatus, newcloginstatus,
+    olddcreateddate, newdcreateddate, oldccreatedby, dmoddate, cusername, cmachineip) VALUES
+('OPERATOR1', 'OPERATOR ONE', 'OPERATOR FIRST', 'N', 'N', now(), now(), 'CCMADMIN', now(), 'CCMADMIN', '127.0.0.1');
+INSERT INTO zensatro.tblutigroupaudit (cgroupid, oldcmenurole, newcmenurole, oldnmenuroleindex, newnmenuroleindex,
+    dmoddate, cusername, cmachineip) SELECT 'GRP01', ' ', 'R', NULL, nroleindex, now(), 'CCMADMIN', '127.0.0.1'
+    FROM zensatro.tblcmroleslookup ORDER BY nroleindex LIMIT 1;
+INSERT INTO zensatro.tblutioraprofileaudit (cprofileid, oldcfaillogattempt, newcfaillogattempt, oldnminpswlength,
+    newnminpswlength, dmoddate, cmachineip, cusername) VALUES ('DEFAULT', '3', '5', 8, 8, now(), '127.0.0.1', 'CCMADMIN');
+INSERT INTO zensatro.tblclientinwardaudit (nserialno, cclientcode, oldnentrymethod, newnentrymethod, oldcsendrecflag,
+    newcsendrecflag, newdstatusdate, olddentrydate, newdentrydate, dmoddate, cusername) VALUES
+(1, 'C0002', 2, 3, 'S', 'R', now(), now(), now(), now(), 'CCMADMIN');

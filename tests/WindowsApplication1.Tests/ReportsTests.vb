@@ -131,6 +131,37 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ''' <summary>The report items whose Refresh lists rows of db/129 (or of the actions the test itself made), with a
+    ''' column and a value that one of the rows shows.</summary>
+    Public Shared ReadOnly Property RptAllReports As TheoryData(Of String, String, String)
+        Get
+            Return New TheoryData(Of String, String, String) From {
+                {"mnurptactionaudit", "Menu Path", "mnurptactionaudit"},
+                {"mnuRptBeneficiaryDetails", "Beneficiary Name", "ASHA RAO"},
+                {"mnuAuditUserlistReport", "New UserName", "OPERATOR FIRST"},
+                {"mnuRptAuditUserGroupProfileR", "Group ID", "GRP01"},
+                {"mnuUserProfileAudit", "New Fail Log Attempt", "5"},
+                {"mnuRptInOutAudit", "Source", "H.O."},
+                {"mnurptsmsemaillog", "Mobile/Email", "9800000001"},
+                {"mnuDocumentDetails", "Documents", "PAN CARD"},
+                {"mnuReEkycDataUpdateReport", "Field Value", "9800000011"},
+                {"mnuRptPanVerifyDetail", "Status", "EXISTING AND VALID"}}
+        End Get
+    End Property
+
+    <Theory, MemberData(NameOf(RptAllReports))>
+    Public Sub CommonReportListsItsRowsForItsMenuItem(item As String, column As String, value As String)
+        Using menu = LoggedInMenu()
+            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
+            CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
+            CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
+            ' Refresh shows the menu item's report (its clsReport method's own SQL) on the grid.
+            LoginTests.Answering(Sub() Run(screen, "FrmRefresh"))
+            Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Contains(value, Enumerable.Range(0, grid.RowCount).Select(Function(i) Convert.ToString(grid.GetRowCellValue(i, column))))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ClientReportShowsTheTransmittedClientsAndExportsThem()
         Using menu = LoggedInMenu()
