@@ -270,3 +270,48 @@ INSERT INTO zensatro.tblutioraprofileaudit (cprofileid, oldcfaillogattempt, newc
 INSERT INTO zensatro.tblclientinwardaudit (nserialno, cclientcode, oldnentrymethod, newnentrymethod, oldcsendrecflag,
     newcsendrecflag, newdstatusdate, olddentrydate, newdentrydate, dmoddate, cusername) VALUES
 (1, 'C0002', 2, 3, 'S', 'R', now(), now(), now(), now(), 'CCMADMIN');
+-- TRIM of a count (the not verified clients' document count): db/120's btrim of a number, for a bigint, which
+-- PostgreSQL would otherwise find in numeric, timestamp and date alike.
+CREATE FUNCTION zensatro.btrim(bigint) RETURNS text LANGUAGE sql IMMUTABLE AS $$ SELECT $1::text $$;
+
+-- The client bank details (LD bank rows paired with the DP bank rows), the CKYC modifications with the KRA entity of
+-- the holder, and the users' logons (Oracle's failed logons, DBA_AUDIT_SESSION, are none here).
+ALTER TABLE zensatro.tblldcldpbank ADD COLUMN IF NOT EXISTS cdefaultmode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbankaccountnumber varchar(4000), ADD COLUMN IF NOT EXISTS cbankcode varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblldclbankdetails (ncommonclientnumber numeric, cfirmnumber varchar(4000),
+    cbankcode varchar(4000), cbankname varchar(4000), cbankaccountnumber varchar(4000), cifsccode varchar(4000),
+    cbranchcode varchar(4000), nbankaccounttype integer);
+CREATE TABLE IF NOT EXISTS zensatro.tblldclbankdetailsaudit (ncommonclientnumber numeric, cfirmnumber varchar(4000),
+    dmoddate timestamp);
+CREATE TABLE IF NOT EXISTS zensatro.tblckycupdated (nedittrannumber numeric, ncommonclientnumber numeric,
+    nholder integer, dupdatedon timestamp, cmaker varchar(4000), cstatusflag varchar(4000),
+    cnameupdateflag varchar(4000), centityupdateflag varchar(4000), caddresschangeflag varchar(4000),
+    ccontactchangeflag varchar(4000), cipvupdateflag varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblccmkracldetails (ncommonclientnumber numeric, nholder integer,
+    centitycode varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblaudituserlogon (cusername varchar(4000), cmachineip varchar(4000),
+    chost varchar(4000), dlogonday timestamp, dlogoffday timestamp, nelapsedminutes numeric);
+CREATE VIEW public.dba_audit_session AS
+SELECT NULL::varchar AS username, NULL::varchar AS userhost, NULL::timestamp AS timestamp,
+       NULL::timestamp AS logoff_time, 0::numeric AS returncode WHERE false;
+GRANT SELECT ON public.dba_audit_session TO PUBLIC;
+-- Oracle's DECODE with four search/result pairs and a default (the CKYC holder), beyond db/120's four without one.
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text,
+                                s4 anyelement, r4 text, otherwise text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
+              WHEN expr IS NOT DISTINCT FROM s2 OR (expr IS NULL AND s2::text = '') THEN r2
+              WHEN expr IS NOT DISTINCT FROM s3 OR (expr IS NULL AND s3::text = '') THEN r3
+              WHEN expr IS NOT DISTINCT FROM s4 OR (expr IS NULL AND s4::text = '') THEN r4
+              ELSE otherwise END
+$$;
+
+UPDATE zensatro.tblldcldpbank SET cdefaultmode = 'NEFT', cbankaccountnumber = '30010001', cbankcode = 'SBI'
+ WHERE ncommonclientnumber = 1;
+INSERT INTO zensatro.tblldclbankdetails (ncommonclientnumber, cfirmnumber, cbankcode, cbankname, cbankaccountnumber,
+    cifsccode, cbranchcode, nbankaccounttype) VALUES (1, 'F01', 'SBI', 'STATE BANK', '30010001', 'SBIN0000001', 'FORT', 1);
+INSERT INTO zensatro.tblckycupdated (nedittrannumber, ncommonclientnumber, nholder, dupdatedon, cmaker, cstatusflag,
+    cnameupdateflag) VALUES (701, 2, 1, now(), 'CCMADMIN', 'U', 'Y');
+INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, centitycode) VALUES (2, 1, 'CVLKRA');
+INSERT INTO zensatro.tblaudituserlogon (cusername, cmachineip, chost, dlogonday, dlogoffday, nelapsedminutes) VALUES
+('OPERATOR1', '127.0.0.2', 'BRANCHPC', now() - interval '1 hour', now(), 60);

@@ -108,7 +108,7 @@ Public Class ReportsTests
     ''' <summary>The report items that open frmRptAll, with the report index each handler gives it.</summary>
     Public Shared ReadOnly Property RptAllItems As TheoryData(Of String, Integer)
         Get
-            Return New TheoryData(Of String, Integer) From {{"mnurptclient", 1}, {"mnurptverify", 2}, {"mnurptnverify", 3}, {"mnuRptInventory", 26}, {"mnuUserlistReport", 36}, {"mnurptutiuserlogon", 34}}
+            Return New TheoryData(Of String, Integer) From {{"mnurptclient", 1}, {"mnurptverify", 2}, {"mnurptnverify", 3}, {"mnuRptInventory", 26}, {"mnuUserlistReport", 36}}
         End Get
     End Property
 
@@ -145,7 +145,11 @@ Public Class ReportsTests
                 {"mnurptsmsemaillog", "Mobile/Email", "9800000001"},
                 {"mnuDocumentDetails", "Documents", "PAN CARD"},
                 {"mnuReEkycDataUpdateReport", "Field Value", "9800000011"},
-                {"mnuRptPanVerifyDetail", "Status", "EXISTING AND VALID"}}
+                {"mnuRptPanVerifyDetail", "Status", "EXISTING AND VALID"},
+                {"mnurptClientBankDetails", "Bene Account Type Code", "10"},
+                {"mnurptckycmodify", "KRA Entity", "CVLKRA"},
+                {"mnurptutiuserlogon", "Machine IP", "127.0.0.2"},
+                {"mnuRptuserLoginDetails", "UserName", "OPERATOR1"}}
         End Get
     End Property
 
@@ -174,13 +178,16 @@ Public Class ReportsTests
             Assert.Equal(2, grid.RowCount)
             Assert.Equal("C0001", grid.GetRowCellValue(0, "CLIENTCODE"))
             Assert.Equal("ABCPD5678L", grid.GetRowCellValue(1, "PANNUMBER"))
-            ' Export writes the grid's rows for a spreadsheet (frmExcelsheet), named after the screen.
+            ' Export writes the grid's rows for a spreadsheet (frmExcelsheet), named after the screen's caption in the
+            ' temporary folder, which other test runs on this machine share: the caption is made this run's own.
+            screen.Text &= Process.GetCurrentProcess().Id
             Dim file = IO.Path.Combine(IO.Path.GetTempPath(), screen.Text.Replace(" ", "") & ".csv")
             IO.File.Delete(file)
             Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmExceldata")))
             Dim lines = IO.File.ReadAllLines(file)
             Assert.Contains("CLIENTCODE", lines(0))
             Assert.Contains(lines, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI"))
+            IO.File.Delete(file)
         End Using
     End Sub
 
