@@ -497,21 +497,24 @@ Namespace DevExpress.XtraVerticalGrid
             ShowRows()
         End Sub
 
-        ''' <summary>Shows every visible row: its caption and the current record's value.</summary>
+        ''' <summary>Shows every visible row: its caption and the current record's value. A handler of CustomDrawRowValueCell
+        ''' gets the cell's bounds in the grid and a surface to draw on; the grid shows the cell's text.</summary>
         Friend Sub ShowRows()
             If _showing Then Return
             _showing = True
             _view.Rows.Clear()
-            For Each r In AllRows().Where(Function(x) x.Visible)
-                Dim isCategory = TypeOf r Is Rows.CategoryRow
-                Dim v = If(isCategory, Nothing, GetValue(r.Properties.FieldName))
-                Dim text = If(isCategory, "", If(r.Properties.RowEdit IsNot Nothing, r.Properties.RowEdit.GetDisplayText(v), r.Properties.Format.GetDisplayText(v)))
-                Dim e As New Events.CustomDrawRowValueCellEventArgs(r, v, text)
-                If Not isCategory Then RaiseEvent CustomDrawRowValueCell(Me, e)
-                Dim i = _view.Rows.Add(r.Properties.Caption, e.CellText)
-                _view.Rows(i).Tag = r
-                _view.Rows(i).ReadOnly = isCategory OrElse r.Properties.ReadOnly
-            Next
+            Using surface As New Bitmap(Math.Max(1, Width), Math.Max(1, _view.RowTemplate.Height)), g = Graphics.FromImage(surface)
+                For Each r In AllRows().Where(Function(x) x.Visible)
+                    Dim isCategory = TypeOf r Is Rows.CategoryRow
+                    Dim v = If(isCategory, Nothing, GetValue(r.Properties.FieldName))
+                    Dim text = If(isCategory, "", If(r.Properties.RowEdit IsNot Nothing, r.Properties.RowEdit.GetDisplayText(v), r.Properties.Format.GetDisplayText(v)))
+                    Dim e As New Events.CustomDrawRowValueCellEventArgs(r, v, text) With {.Graphics = g, .Bounds = New Rectangle(0, 0, surface.Width, surface.Height)}
+                    If Not isCategory Then RaiseEvent CustomDrawRowValueCell(Me, e)
+                    Dim i = _view.Rows.Add(r.Properties.Caption, e.CellText)
+                    _view.Rows(i).Tag = r
+                    _view.Rows(i).ReadOnly = isCategory OrElse r.Properties.ReadOnly
+                Next
+            End Using
             _showing = False
         End Sub
 

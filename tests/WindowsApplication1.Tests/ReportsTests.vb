@@ -225,6 +225,7 @@ Public Class ReportsTests
     <InlineData("RptClientMasterAudittrail", GetType(WindowsApplication1.frmAuditLDReports))>
     <InlineData("mnuldclbrokreport", GetType(WindowsApplication1.frmAuditLDReports))>
     <InlineData("mnuPCRReports", GetType(WindowsApplication1.frmPCRReports))>
+    <InlineData("mnudailyDataVerify", GetType(WindowsApplication1.FrmDailyDataVerify))>
     Public Sub ReportScreenOpensForItsMenuItem(item As String, screen As Type)
         Using menu = LoggedInMenu()
             Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
