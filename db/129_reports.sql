@@ -315,3 +315,28 @@ INSERT INTO zensatro.tblckycupdated (nedittrannumber, ncommonclientnumber, nhold
 INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, centitycode) VALUES (2, 1, 'CVLKRA');
 INSERT INTO zensatro.tblaudituserlogon (cusername, cmachineip, chost, dlogonday, dlogoffday, nelapsedminutes) VALUES
 ('OPERATOR1', '127.0.0.2', 'BRANCHPC', now() - interval '1 hour', now(), 60);
+
+-- The CDD client audit: each change of a client's CDD details (PAN, type, risk, reviews, approval) with its old and
+-- new value, user and machine.
+CREATE TABLE IF NOT EXISTS zensatro.tblclcdddetailsaudit (ncommonclientnumber numeric, oldcpannumber varchar(4000),
+    newcpannumber varchar(4000), oldctype varchar(4000), newctype varchar(4000), oldcentitycode varchar(4000),
+    newcentitycode varchar(4000), olddcddopendate timestamp, newdcddopendate timestamp, oldcclientcode varchar(4000),
+    newcclientcode varchar(4000), oldcclientname varchar(4000), newcclientname varchar(4000),
+    oldcclientstatus varchar(4000), newcclientstatus varchar(4000), olddaccountopendon timestamp,
+    newdaccountopendon timestamp, oldcuccclientcategory varchar(4000), newcuccclientcategory varchar(4000),
+    oldcbranchname varchar(4000), newcbranchname varchar(4000), olddreviewdate timestamp, newdreviewdate timestamp,
+    olddnextreviewdate timestamp, newdnextreviewdate timestamp, oldcrisktype varchar(4000),
+    newcrisktype varchar(4000), oldcpepflag varchar(4000), newcpepflag varchar(4000), oldcpeppan varchar(4000),
+    newcpeppan varchar(4000), oldcriskreason1 varchar(4000), newcriskreason1 varchar(4000),
+    oldcsarremark varchar(4000), newcsarremark varchar(4000), oldcdeticaremark varchar(4000),
+    newcdeticaremark varchar(4000), oldncurrentaum numeric, newncurrentaum numeric, oldcreviewedby varchar(4000),
+    newcreviewedby varchar(4000), oldcapprovedby varchar(4000), newcapprovedby varchar(4000),
+    oldcapprovedesignation varchar(4000), newcapprovedesignation varchar(4000), olddapprovaldate timestamp,
+    newdapprovaldate timestamp, oldccategorychangepanflag varchar(4000), newccategorychangepanflag varchar(4000),
+    oldccategorychangepan varchar(4000), newccategorychangepan varchar(4000), oldcoldrisktype varchar(4000),
+    newcoldrisktype varchar(4000), olddchangesdate timestamp, newdchangesdate timestamp,
+    oldcdocumentsubmitted varchar(4000), newcdocumentsubmitted varchar(4000), dmoddate timestamp,
+    cusername varchar(4000), cmachineip varchar(4000));
+INSERT INTO zensatro.tblclcdddetailsaudit (ncommonclientnumber, oldcpannumber, newcpannumber, oldcrisktype,
+    newcrisktype, olddaccountopendon, newdaccountopendon, dmoddate, cusername, cmachineip) VALUES
+(1, 'ABCPR1234K', 'ABCPR1234K', 'LOW', 'HIGH', now(), now(), now(), 'CCMADMIN', '127.0.0.1');

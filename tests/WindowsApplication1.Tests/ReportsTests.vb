@@ -149,7 +149,8 @@ Public Class ReportsTests
                 {"mnurptClientBankDetails", "Bene Account Type Code", "10"},
                 {"mnurptckycmodify", "KRA Entity", "CVLKRA"},
                 {"mnurptutiuserlogon", "Machine IP", "127.0.0.2"},
-                {"mnuRptuserLoginDetails", "UserName", "OPERATOR1"}}
+                {"mnuRptuserLoginDetails", "UserName", "OPERATOR1"},
+                {"mnuCDDClientAuditRpt", "New PAN Number", "ABCPR1234K"}}
         End Get
     End Property
 
