@@ -108,7 +108,7 @@ Public Class ReportsTests
     ''' <summary>The report items that open frmRptAll, with the report index each handler gives it.</summary>
     Public Shared ReadOnly Property RptAllItems As TheoryData(Of String, Integer)
         Get
-            Return New TheoryData(Of String, Integer) From {{"mnurptclient", 1}, {"mnurptverify", 2}, {"mnurptnverify", 3}, {"mnuRptInventory", 26}, {"mnuUserlistReport", 36}, {"mnurptutiuserlogon", 34}}
+            Return New TheoryData(Of String, Integer) From {{"mnurptclient", 1}, {"mnurptverify", 2}, {"mnurptnverify", 3}, {"mnuRptInventory", 26}, {"mnuUserlistReport", 36}}
         End Get
     End Property
 
@@ -131,6 +131,42 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ''' <summary>The report items whose Refresh lists rows of db/129 (or of the actions the test itself made), with a
+    ''' column and a value that one of the rows shows.</summary>
+    Public Shared ReadOnly Property RptAllReports As TheoryData(Of String, String, String)
+        Get
+            Return New TheoryData(Of String, String, String) From {
+                {"mnurptactionaudit", "Menu Path", "mnurptactionaudit"},
+                {"mnuRptBeneficiaryDetails", "Beneficiary Name", "ASHA RAO"},
+                {"mnuAuditUserlistReport", "New UserName", "OPERATOR FIRST"},
+                {"mnuRptAuditUserGroupProfileR", "Group ID", "GRP01"},
+                {"mnuUserProfileAudit", "New Fail Log Attempt", "5"},
+                {"mnuRptInOutAudit", "Source", "H.O."},
+                {"mnurptsmsemaillog", "Mobile/Email", "9800000001"},
+                {"mnuDocumentDetails", "Documents", "PAN CARD"},
+                {"mnuReEkycDataUpdateReport", "Field Value", "9800000011"},
+                {"mnuRptPanVerifyDetail", "Status", "EXISTING AND VALID"},
+                {"mnurptClientBankDetails", "Bene Account Type Code", "10"},
+                {"mnurptckycmodify", "KRA Entity", "CVLKRA"},
+                {"mnurptutiuserlogon", "Machine IP", "127.0.0.2"},
+                {"mnuRptuserLoginDetails", "UserName", "OPERATOR1"},
+                {"mnuCDDClientAuditRpt", "New PAN Number", "ABCPR1234K"}}
+        End Get
+    End Property
+
+    <Theory, MemberData(NameOf(RptAllReports))>
+    Public Sub CommonReportListsItsRowsForItsMenuItem(item As String, column As String, value As String)
+        Using menu = LoggedInMenu()
+            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
+            CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
+            CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
+            ' Refresh shows the menu item's report (its clsReport method's own SQL) on the grid.
+            LoginTests.Answering(Sub() Run(screen, "FrmRefresh"))
+            Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Contains(value, Enumerable.Range(0, grid.RowCount).Select(Function(i) Convert.ToString(grid.GetRowCellValue(i, column))))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ClientReportShowsTheTransmittedClientsAndExportsThem()
         Using menu = LoggedInMenu()
@@ -143,13 +179,16 @@ Public Class ReportsTests
             Assert.Equal(2, grid.RowCount)
             Assert.Equal("C0001", grid.GetRowCellValue(0, "CLIENTCODE"))
             Assert.Equal("ABCPD5678L", grid.GetRowCellValue(1, "PANNUMBER"))
-            ' Export writes the grid's rows for a spreadsheet (frmExcelsheet), named after the screen.
+            ' Export writes the grid's rows for a spreadsheet (frmExcelsheet), named after the screen's caption in the
+            ' temporary folder, which other test runs on this machine share: the caption is made this run's own.
+            screen.Text &= Process.GetCurrentProcess().Id
             Dim file = IO.Path.Combine(IO.Path.GetTempPath(), screen.Text.Replace(" ", "") & ".csv")
             IO.File.Delete(file)
             Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmExceldata")))
             Dim lines = IO.File.ReadAllLines(file)
             Assert.Contains("CLIENTCODE", lines(0))
             Assert.Contains(lines, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI"))
+            IO.File.Delete(file)
         End Using
     End Sub
 
@@ -187,6 +226,7 @@ Public Class ReportsTests
     <InlineData("RptClientMasterAudittrail", GetType(WindowsApplication1.frmAuditLDReports))>
     <InlineData("mnuldclbrokreport", GetType(WindowsApplication1.frmAuditLDReports))>
     <InlineData("mnuPCRReports", GetType(WindowsApplication1.frmPCRReports))>
+    <InlineData("mnudailyDataVerify", GetType(WindowsApplication1.FrmDailyDataVerify))>
     Public Sub ReportScreenOpensForItsMenuItem(item As String, screen As Type)
         Using menu = LoggedInMenu()
             Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
