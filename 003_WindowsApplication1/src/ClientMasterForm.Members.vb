@@ -138,13 +138,6 @@ Friend NotInheritable Class clsStockHolding
     End Function
 End Class
 
-Partial Public Class CryptingEngine
-    ' The form that passes a second argument (the caller's error text), as the other copy of this class takes it.
-    Public Shared Function Decrypt(ByVal toDecrypt As String, ByVal forError As String) As String
-        Return Decrypt(toDecrypt)
-    End Function
-End Class
-
 ' The tabs' fields and handlers the load names and no built piece declares. The fields are those of the waiting pieces
 ' UsrLDDetails.29 (grvwldjobbingbrokerage) and UsrNSDLDetails.2 (the penny-drop layout items), made here so the load
 ' can set them. The handlers the load runs at once are in no file, and set up nothing here: the controls most of them
