@@ -49,7 +49,9 @@ Public Class AdminUtilitiesTests
                                    Dim name = AllControls(f).OfType(Of ComboBox)().FirstOrDefault()
                                    If file IsNot Nothing AndAlso name IsNot Nothing Then
                                        name.Text = file
-                                       AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save").PerformClick()
+                                       ' Clicked after this tick, so that a message the window shows on the way is answered too.
+                                       Dim ok = AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save")
+                                       f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
                                        Continue For
                                    End If
                                    Dim text = f.GetType().GetField("msgbox_text", Hidden)

@@ -33,6 +33,9 @@ Public Class LoginTests
         Environment.SetEnvironmentVariable("CMHOME", home)
         ' The login makes c:\Temp when Dir does not find it; under Mono Dir looks for it as Temp in a folder "c:".
         Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "c:", "Temp"))
+        ' Mono's file window opens on the desktop folder when the folder it last showed is gone, and refuses a file there
+        ' while that folder does not exist.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
     End Sub
 
     ''' <summary>Closes the message boxes the program shows while the action runs and gives their captions.</summary>

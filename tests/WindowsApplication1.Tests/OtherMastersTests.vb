@@ -67,8 +67,11 @@ Public Class OtherMastersTests
                                        shown.Add(f.Text)
                                        Dim all = Descendants(f).ToList()
                                        all.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                       all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")?.PerformClick()
-                                       If f.Visible Then f.Close()
+                                       ' Clicked after this tick, so that a message the window shows on the way is answered too.
+                                       f.BeginInvoke(New MethodInvoker(Sub()
+                                                                           all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")?.PerformClick()
+                                                                           If f.Visible Then f.Close()
+                                                                       End Sub))
                                    Else
                                        shown.Add(f.Text)
                                        f.Close()
