@@ -488,8 +488,8 @@ ALTER TABLE zensatro.tblparameter ADD COLUMN IF NOT EXISTS ndays numeric;
 CREATE TABLE zensatro.tblstockspecific (ncommonclientnumber numeric, cschemecode varchar(20));
 CREATE TABLE zensatro.tblutispecificbank (ncommonclientnumber numeric, cchequenumber varchar(20), crecieptno varchar(20),
     cdescription varchar(200), cchequestatus varchar(40), creversalbrokflag varchar(1) DEFAULT 'N');
-INSERT INTO zensatro.tblstockspecific (ncommonclientnumber, cschemecode) VALUES (1, 'SCH1');
-INSERT INTO zensatro.tblbrokscheme (cschemecode, cfirmnumber, crevertcschemecode) VALUES ('SCH1', '1', 'SCH0');
+INSERT INTO zensatro.tblstockspecific (ncommonclientnumber, cschemecode) VALUES (1, 'SPC1');
+INSERT INTO zensatro.tblbrokscheme (cschemecode, cfirmnumber, crevertcschemecode) VALUES ('SPC1', '1', 'SCH0');
 INSERT INTO zensatro.tblutispecificbank (ncommonclientnumber, cchequenumber, crecieptno, cdescription, cchequestatus, creversalbrokflag)
 VALUES (1, '123456', 'R0001', 'REFUND', 'Cheque Refundable', 'N');
 INSERT INTO zensatro.tblbrokschemedel (cschemecode, cfirmnumber, cdeliverybrokcode, cexchcode, cgroupcode, nprouctcode)
