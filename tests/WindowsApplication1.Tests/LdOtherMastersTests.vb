@@ -525,7 +525,8 @@ Public Class LdOtherMastersTests
                 Toolbar(bar, "Add")
                 Member(screen, "chkCboEditFirmNo").EditValue = "1"
                 Member(screen, "ctxtClientCode").Text = "CL01"
-                Member(screen, "cboEditSegment").Text = "Cash Segment"
+                ' The segment's change lists its exchanges (a query, whose error would show a box).
+                Answering(Sub() Member(screen, "cboEditSegment").Text = "Cash Segment")
                 Dim rows = CType(Member(screen, "beAddRemRow"), DevExpress.XtraEditors.ButtonEdit)
                 For Each selection In {"Trade Date", "Quantity"}
                     Member(screen, "leSelection").EditValue = selection
