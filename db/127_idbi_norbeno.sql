@@ -10,6 +10,8 @@ CREATE TABLE zensatro.tblnorbenoagentcatg (
   cagentcatgname varchar(100) NOT NULL,
   cagentcatgremark varchar(100));
 
+CREATE VIEW zensatro.tblidbiagentcatg AS SELECT cagentcatgcode, cagentcatgname, cagentcatgremark FROM zensatro.tblnorbenoagentcatg;
+
 CREATE TABLE zensatro.tblidbibank (
   cbankcode varchar(10) PRIMARY KEY,
   cbankname varchar(50) NOT NULL);
@@ -154,10 +156,43 @@ BEGIN
           trim(icmobilenumber), trim(icsendsms), trim(icemailaddress), trim(iccontactperson), trim(iccitycode)]);
 END $$;
 
+CREATE TABLE zensatro.tblidbiteamleaderdst (
+  cteamleaderdstcode varchar(10) PRIMARY KEY,
+  cteamleaderdstname varchar(50) NOT NULL,
+  cbranchcode varchar(10), cregioncode varchar(10), ccitycode varchar(5),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  ccity varchar(50), cstate varchar(50), cpin varchar(10), ccountry varchar(50),
+  cphonenumber varchar(30), cfaxnumber varchar(30), cmobilenumber varchar(30), csendsms varchar(1),
+  cemailaddress varchar(100), ccontactperson varchar(50), cagentcatg varchar(10), cpan varchar(10),
+  cbankname varchar(50), cbankbranchname varchar(50), cbankaccountno varchar(30), cbankmicrcode varchar(15),
+  cemployee varchar(1));
+
+CREATE PROCEDURE zensatro.sp_idbiteamleaderdstmast(OUT oresult varchar, IN iuact varchar, IN icteamleaderagentcode varchar,
+  IN icteamleaderagentname varchar, IN icbranchcode varchar, IN icregioncode varchar, IN icaddress1 varchar,
+  IN icaddress2 varchar, IN icaddress3 varchar, IN iccity varchar, IN icstate varchar, IN icpin varchar,
+  IN iccountry varchar, IN icphonenumber varchar, IN icfaxnumber varchar, IN icmobilenumber varchar,
+  IN icsendsms varchar, IN icemailaddress varchar, IN iccontactperson varchar, IN iccitycode varchar,
+  IN icagentcatg varchar, IN icpan varchar, IN icbankname varchar, IN icbankbranchname varchar,
+  IN icbankaccountno varchar, IN icbankmicrcode varchar, IN icemployee varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbiteamleaderdst', 'cteamleaderdstcode', iuact, trim(icteamleaderagentcode),
+    ARRAY['cteamleaderdstname', 'cbranchcode', 'cregioncode', 'caddress1', 'caddress2', 'caddress3', 'ccity', 'cstate',
+          'cpin', 'ccountry', 'cphonenumber', 'cfaxnumber', 'cmobilenumber', 'csendsms', 'cemailaddress',
+          'ccontactperson', 'ccitycode', 'cagentcatg', 'cpan', 'cbankname', 'cbankbranchname', 'cbankaccountno',
+          'cbankmicrcode', 'cemployee'],
+    ARRAY[trim(icteamleaderagentname), trim(icbranchcode), trim(icregioncode), trim(icaddress1), trim(icaddress2),
+          trim(icaddress3), trim(iccity), trim(icstate), trim(icpin), trim(iccountry), trim(icphonenumber),
+          trim(icfaxnumber), trim(icmobilenumber), trim(icsendsms), trim(icemailaddress), trim(iccontactperson),
+          trim(iccitycode), trim(icagentcatg), trim(icpan), trim(icbankname), trim(icbankbranchname),
+          trim(icbankaccountno), trim(icbankmicrcode), trim(icemployee)]);
+END $$;
+
 -- The regions the city master's region look-up offers.
 INSERT INTO zensatro.tblidbiregion (cregioncode, cregionname) VALUES ('NR', 'NORTH REGION'), ('WR', 'WEST REGION');
 -- A city and a state for the source branch master's look-ups.
 INSERT INTO zensatro.tblnorbenocity (ccitycode, ccityname, cregioncode) VALUES ('PNJ', 'PANAJI', 'WR');
 INSERT INTO zensatro.tblnorbenostate (cstatecode, cstatename) VALUES ('GA', 'GOA');
--- A source branch for the DST master's branch look-up.
+-- A source branch and an agent category for the DST and team leader masters' look-ups.
+INSERT INTO zensatro.tblnorbenoagentcatg (cagentcatgcode, cagentcatgname) VALUES ('RET', 'RETAIL');
 INSERT INTO zensatro.tblidbisourcebr (csbrcode, csbrname, cregioncode, ccitycode) VALUES ('SBR', 'PANAJI', 'WR', 'PNJ');

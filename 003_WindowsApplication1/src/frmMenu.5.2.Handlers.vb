@@ -122,13 +122,6 @@ Partial Public Class frmMenu
         Me.mnuuticountrymaster.Enabled = False
     End Sub
 
-    Private Sub mnuNorbenoTeamleaderdst_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamleaderdst.ItemClick
-        MainformDisplay()
-        frmidbiteamleaderdstmast.MdiParent = Me
-        frmidbiteamleaderdstmast.Show()
-        Me.mnuNorbenoTeamleaderdst.Enabled = False
-    End Sub
-
     Private Sub mnuNorbenoAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoAgent.ItemClick
         MainformDisplay()
         frmidbiagentmast.MdiParent = Me

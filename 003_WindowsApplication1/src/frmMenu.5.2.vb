@@ -364,4 +364,11 @@ Partial Public Class frmMenu
         Me.mnuNorbenoDST.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoTeamleaderdst_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamleaderdst.ItemClick
+        MainformDisplay()
+        frmidbiteamleaderdstmast.MdiParent = Me
+        frmidbiteamleaderdstmast.Show()
+        Me.mnuNorbenoTeamleaderdst.Enabled = False
+    End Sub
+
 End Class

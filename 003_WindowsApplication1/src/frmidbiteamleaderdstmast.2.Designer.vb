@@ -3,6 +3,29 @@ Imports TORVEDOR.ApplicationSetting
 Partial Class frmidbiteamleaderdstmast
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents lblMICRCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblBranchName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtBranchName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblAccountNumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblBankName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtAccountNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtBankName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
+    Friend WithEvents chkSendSMS As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblEmailId As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtEmailID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblMobileNumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtMobileNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblFaxNumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblContactPerson As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblPhonenumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtContactPerson As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtFaxnumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtPhonenumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leStateMast As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leCityMast As DevExpress.XtraEditors.LookUpEdit
+
     Friend WithEvents GrpTeamLeaderDSTInformation As DevExpress.XtraEditors.GroupControl
     Friend WithEvents ctxtNORBENORegionName As DevExpress.XtraEditors.TextEdit
     Friend WithEvents leRegionCode As DevExpress.XtraEditors.LookUpEdit
