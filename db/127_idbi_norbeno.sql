@@ -188,6 +188,38 @@ BEGIN
           trim(icbankaccountno), trim(icbankmicrcode), trim(icemployee)]);
 END $$;
 
+CREATE TABLE zensatro.tblidbiicmsdst (
+  cicmsdstcode varchar(10) PRIMARY KEY,
+  cicmsdstname varchar(50) NOT NULL,
+  cbranchcode varchar(10), cregioncode varchar(10), cteamleaderdstcode varchar(10), ccitycode varchar(5),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  ccity varchar(50), cstate varchar(50), cpin varchar(10), ccountry varchar(50),
+  cphonenumber varchar(30), cfaxnumber varchar(30), cmobilenumber varchar(30), csendsms varchar(1),
+  cemailaddress varchar(100), ccontactperson varchar(50), cagentcatg varchar(10), cpan varchar(10),
+  cbankname varchar(50), cbankbranchname varchar(50), cbankaccountno varchar(30), cbankmicrcode varchar(15),
+  cemployee varchar(1));
+
+CREATE PROCEDURE zensatro.sp_idbiicmsdstmast(OUT oresult varchar, IN iuact varchar, IN icicmsdstcode varchar,
+  IN icicmsdstname varchar, IN icbranchcode varchar, IN icregioncode varchar, IN icteamleaderdstcode varchar,
+  IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iccity varchar, IN icstate varchar,
+  IN icpin varchar, IN iccountry varchar, IN icphonenumber varchar, IN icfaxnumber varchar, IN icmobilenumber varchar,
+  IN icsendsms varchar, IN icemailaddress varchar, IN iccontactperson varchar, IN iccitycode varchar,
+  IN icagentcatg varchar, IN icpan varchar, IN icbankname varchar, IN icbankbranchname varchar,
+  IN icbankaccountno varchar, IN icbankmicrcode varchar, IN icemployee varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbiicmsdst', 'cicmsdstcode', iuact, trim(icicmsdstcode),
+    ARRAY['cicmsdstname', 'cbranchcode', 'cregioncode', 'cteamleaderdstcode', 'caddress1', 'caddress2', 'caddress3',
+          'ccity', 'cstate', 'cpin', 'ccountry', 'cphonenumber', 'cfaxnumber', 'cmobilenumber', 'csendsms',
+          'cemailaddress', 'ccontactperson', 'ccitycode', 'cagentcatg', 'cpan', 'cbankname', 'cbankbranchname',
+          'cbankaccountno', 'cbankmicrcode', 'cemployee'],
+    ARRAY[trim(icicmsdstname), trim(icbranchcode), trim(icregioncode), trim(icteamleaderdstcode), trim(icaddress1),
+          trim(icaddress2), trim(icaddress3), trim(iccity), trim(icstate), trim(icpin), trim(iccountry),
+          trim(icphonenumber), trim(icfaxnumber), trim(icmobilenumber), trim(icsendsms), trim(icemailaddress),
+          trim(iccontactperson), trim(iccitycode), trim(icagentcatg), trim(icpan), trim(icbankname),
+          trim(icbankbranchname), trim(icbankaccountno), trim(icbankmicrcode), trim(icemployee)]);
+END $$;
+
 -- The regions the city master's region look-up offers.
 INSERT INTO zensatro.tblidbiregion (cregioncode, cregionname) VALUES ('NR', 'NORTH REGION'), ('WR', 'WEST REGION');
 -- A city and a state for the source branch master's look-ups.
@@ -196,3 +228,6 @@ INSERT INTO zensatro.tblnorbenostate (cstatecode, cstatename) VALUES ('GA', 'GOA
 -- A source branch and an agent category for the DST and team leader masters' look-ups.
 INSERT INTO zensatro.tblnorbenoagentcatg (cagentcatgcode, cagentcatgname) VALUES ('RET', 'RETAIL');
 INSERT INTO zensatro.tblidbisourcebr (csbrcode, csbrname, cregioncode, ccitycode) VALUES ('SBR', 'PANAJI', 'WR', 'PNJ');
+-- A team leader DST for the ICMS DST master's look-up.
+INSERT INTO zensatro.tblidbiteamleaderdst (cteamleaderdstcode, cteamleaderdstname, cbranchcode, cregioncode, ccitycode)
+VALUES ('TLS', 'SEQUEIRA', 'SBR', 'WR', 'PNJ');

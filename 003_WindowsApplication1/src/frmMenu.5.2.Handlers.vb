@@ -87,13 +87,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoFranchisee.Enabled = False
     End Sub
 
-    Private Sub mnuNorbenoICMSDst_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoICMSDst.ItemClick
-        MainformDisplay()
-        frmidbiicmsdstmast.MdiParent = Me
-        frmidbiicmsdstmast.Show()
-        Me.mnuNorbenoICMSDst.Enabled = False
-    End Sub
-
     Private Sub mnuNorbenoTeamLeaderAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamLeaderAgent.ItemClick
         MainformDisplay()
         frmidbiteamleaderagentmast.MdiParent = Me

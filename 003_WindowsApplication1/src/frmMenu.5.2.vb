@@ -371,4 +371,11 @@ Partial Public Class frmMenu
         Me.mnuNorbenoTeamleaderdst.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoICMSDst_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoICMSDst.ItemClick
+        MainformDisplay()
+        frmidbiicmsdstmast.MdiParent = Me
+        frmidbiicmsdstmast.Show()
+        Me.mnuNorbenoICMSDst.Enabled = False
+    End Sub
+
 End Class

@@ -26,18 +26,18 @@ Partial Public Class frmidbiicmsdstmast
     Private mCucat As String
 
     ''' <summary>
-    ''' These are plain Public Event declarations, so listeners attach with AddHandler, and raising
-    ''' an event with no subscribers does nothing.
+    ''' The toolbar's events, as private as their delegate types: the form's own toolbar raises them and its own
+    ''' handlers take them; raising an event with no handler does nothing.
     ''' </summary>
-    Public Event frmAdd As frmAddEventHandler
-    Public Event frmEdit As frmEditEventHandler
-    Public Event frmDelete As frmDeleteEventHandler
-    Public Event frmRefresh As frmRefreshEventHandler
-    Public Event frmSave As frmSaveEventHandler
-    Public Event frmBrowse As frmBrowseEventHandler
-    Public Event frmFind As frmFindEventHandler
-    Public Event frmExit As frmExitEventHandler
-    Public Event frmExcel As frmExcelEventHandler
+    Private Event frmAdd As frmAddEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmFind As frmFindEventHandler
+    Private Event frmExit As frmExitEventHandler
+    Private Event frmExcel As frmExcelEventHandler
 
     ''' <summary>
     ''' A Boolean field starts as False, so the form begins in the not-exiting state unless code

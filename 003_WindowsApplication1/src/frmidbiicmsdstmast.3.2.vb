@@ -182,7 +182,7 @@ Partial Public Class frmidbiicmsdstmast
 
         '--- Disable Refresh And Exit Button.
 
-        For Each loF In brMainMenu.Items
+        For Each loF As Object In brMainMenu.Items
             ' Under Option Compare Text these name checks ignore case.
             If loF.name = "Refresh" Or loF.name = "Exit" Then
                 loF.enabled = False
