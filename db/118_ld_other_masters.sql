@@ -219,7 +219,7 @@ INSERT INTO zensatro.tblamlmaster VALUES ('1', 1, 2026, 100000, 1000000, 50000, 
 CREATE TABLE IF NOT EXISTS zensatro.branch (branchcode varchar(20), branchname varchar(100));
 INSERT INTO zensatro.branch VALUES ('HO', 'HEAD OFFICE');
 CREATE TABLE IF NOT EXISTS zensatro.tblopenbal (
-    cfirmnumber varchar(10), caccountcode varchar(20), cexchcode varchar(10), cbranch varchar(20), nproductcode numeric,
+    cfirmnumber varchar(10), caccountcode varchar(20), cexchcode char(10), cbranch varchar(20), nproductcode numeric,
     nsubproductcode numeric, nopening numeric(18, 2), cdebitcredit varchar(10)
 );
 
@@ -302,3 +302,114 @@ END $$;
 -- ISIN Master: the L&D firms it lists for its firm box and grid (the query builder's getALLFirmnumber reads them).
 CREATE TABLE IF NOT EXISTS zensatro.ldprdmast (acprcode varchar(10), acprname varchar(100), active varchar(1), accgroupcode varchar(20), clientcode varchar(20));
 INSERT INTO zensatro.ldprdmast (acprcode, acprname, active) VALUES ('1', 'CCM SECURITIES LTD', 'Y');
+
+-- Sp_OpeningBalMaster (the opening balance's Save): its files, sent into the database's import folder (the folder the
+-- screen names, D:\ldoutput, is the back office's name for it), hold per account firm|own code|exchange|branch|
+-- balance|Debit/Credit|product|year|sub-product| and end with 99|EOF. The balances replace those of the firm, exchange
+-- and branch; the ledger files, sent only when debits and credits agree, post each balance to the back office's
+-- ledger (firm|own code|date|reference|sub-product+1|D/C|debit|credit|1|branch|family|exchange|sub code|group|
+-- FU|product|sub-product|) with its narration (firm|own code|date|reference|sub-product+1|narration|...).
+CREATE TABLE IF NOT EXISTS ldbo.fledger (firmnumber varchar(10), oowncode varchar(20), vdate varchar(20), vno varchar(40),
+    crdr varchar(1), ndebit numeric(18, 2), ncredit numeric(18, 2), branch varchar(20), exchange varchar(10),
+    nproductcode numeric, nsubproductcode numeric, narration varchar(200));
+CREATE OR REPLACE PROCEDURE zensatro.sp_openingbalmaster(OUT oresult varchar, IN icfirmnum varchar, IN icopbalfile varchar,
+    IN icledgerfile varchar, IN icfaleddescrfile varchar, IN icexchange varchar, IN icbranch varchar, IN icfiledirectory varchar)
+LANGUAGE plpgsql AS $$
+DECLARE lcfolder varchar := (SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'); f text[];
+BEGIN
+  DELETE FROM zensatro.tblopenbal WHERE cfirmnumber = icfirmnum AND cexchcode = icexchange AND cbranch = icbranch;
+  FOR f IN SELECT string_to_array(array_to_string(l, ','), '|') FROM zensatro.read_import_file(lcfolder, icopbalfile) AS l LOOP
+    CONTINUE WHEN f[1] = '99';
+    INSERT INTO zensatro.tblopenbal VALUES (f[1], f[2], f[3], f[4], nullif(f[7], '')::numeric, nullif(f[9], '')::numeric,
+      f[5]::numeric, f[6]);
+  END LOOP;
+  IF coalesce(icledgerfile, '') <> '' THEN
+    DELETE FROM ldbo.fledger WHERE firmnumber = icfirmnum AND exchange = icexchange AND branch = icbranch AND vno LIKE 'OPNG%';
+    FOR f IN SELECT string_to_array(array_to_string(l, ','), '|') FROM zensatro.read_import_file(lcfolder, icledgerfile) AS l LOOP
+      CONTINUE WHEN f[1] = '99';
+      INSERT INTO ldbo.fledger VALUES (f[1], f[2], f[3], f[4], f[6], f[7]::numeric, f[8]::numeric, f[10], f[12],
+        nullif(f[16], '')::numeric, nullif(f[17], '')::numeric);
+    END LOOP;
+    FOR f IN SELECT string_to_array(array_to_string(l, ','), '|') FROM zensatro.read_import_file(lcfolder, icfaleddescrfile) AS l LOOP
+      CONTINUE WHEN f[1] = '99';
+      UPDATE ldbo.fledger SET narration = f[6] WHERE firmnumber = f[1] AND oowncode = f[2] AND vno = f[4];
+    END LOOP;
+  END IF;
+  oresult := '99Opening Balance Saved';
+END $$;
+
+-- The back office's file host (tblfirmbehaviour over the L&D link): the screens that send a file to the L&D side
+-- (CCMFileTransfer) put it there by FTP, on the FTP server of the import folder (db/121); the opening balance's
+-- query of it asks for no row (1=2) and copies its files to the L&D share (gcLDoutput) instead.
+CREATE TABLE IF NOT EXISTS zensatro.tblfirmbehaviour (chostname varchar(100), cloginuser varchar(50), cloginpassword varchar(50), nportnumber numeric);
+INSERT INTO zensatro.tblfirmbehaviour VALUES ('127.0.0.1', 'ccm', 'ccm', 2121);
+-- Its query compares the trimmed port (text) with 0, which Oracle does as numbers.
+CREATE OR REPLACE FUNCTION zensatro.text_ne_integer(a text, b integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS $$ SELECT a::numeric <> b $$;
+CREATE OPERATOR zensatro.<> (LEFTARG = text, RIGHTARG = integer, FUNCTION = zensatro.text_ne_integer);
+
+-- sp_LdFiiCiXls (the FII/IC XLS field master's Save and Delete): the file the screen sent by FTP into the import folder
+-- holds one line per selection: selection~order~caption~prefix~suffix~format~excel column~retrieve field~4 default
+-- buy/sell texts~13 headers~13 footers~exchange prefixes~exchange suffixes (both absent when no exchange is listed)~
+-- group field~file type~trade-wise~group-by total~file naming~vertical contract~separator~e-mail~subject~exchange
+-- output~buy/sell sheets~show header~. The layout of the client, segment and format number is replaced for each firm
+-- (icfirmnumber joins them by ~); D removes it.
+CREATE OR REPLACE FUNCTION zensatro.fii_numeric(v text) RETURNS numeric LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN btrim(v) ~ '^-?[0-9]+(\.[0-9]+)?$' THEN btrim(v)::numeric END $$;
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldfiicixls(OUT oresult varchar, IN icfirmnumber varchar, IN icfinancialyear varchar,
+    IN icclientcode varchar, IN icsegment varchar, IN informatnumber numeric, IN icemailbody varchar, IN icimportfile varchar,
+    IN icuact varchar)
+LANGUAGE plpgsql AS $$
+DECLARE lcfirm varchar; f text[]; n integer; lbfirst boolean;
+BEGIN
+  FOREACH lcfirm IN ARRAY string_to_array(icfirmnumber, '~') LOOP
+    CONTINUE WHEN btrim(lcfirm) = '';
+    DELETE FROM zensatro.tblfiixls WHERE cfirmnumber = lcfirm AND cclientcode = icclientcode AND csegment = icsegment AND nformatnumber = informatnumber;
+    DELETE FROM zensatro.tblfiixlshead WHERE cfirmnumber = lcfirm AND cclientcode = icclientcode AND csegment = icsegment AND nformatnumber = informatnumber;
+    CONTINUE WHEN icuact = 'D';
+    lbfirst := true;
+    FOR f IN SELECT string_to_array(array_to_string(l, ','), '~') FROM zensatro.read_import_file((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), icimportfile) AS l LOOP
+      n := array_length(f, 1);
+      CONTINUE WHEN n < 51;
+      INSERT INTO zensatro.tblfiixls VALUES (lcfirm, icclientcode, icsegment, f[1], zensatro.fii_numeric(f[2]), f[3], f[4], f[5], f[6], f[8], f[n - 12], informatnumber, zensatro.fii_numeric(f[7]));
+      IF lbfirst THEN
+        INSERT INTO zensatro.tblfiixlshead VALUES (lcfirm, icclientcode, icsegment, f[9], f[10], f[11], f[12],
+          f[13], f[14], f[15], f[16], f[17], f[18], f[19], f[20], f[21], f[22], f[23], f[24], f[25],
+          f[26], f[27], f[28], f[29], f[30], f[31], f[32], f[33], f[34], f[35], f[36], f[37], f[38],
+          CASE WHEN n - 13 >= 39 THEN f[39] END, CASE WHEN n - 13 >= 40 THEN f[40] END, NULL, NULL, NULL, NULL, informatnumber,
+          f[n - 11], f[n - 10], f[n - 9], f[n - 7], f[n - 6], f[n - 8], f[n - 5], f[n - 4], icemailbody,
+          zensatro.fii_numeric(f[n - 3]), zensatro.fii_numeric(f[n - 2]), zensatro.fii_numeric(f[n - 1]));
+        lbfirst := false;
+      END IF;
+    END LOOP;
+  END LOOP;
+  oresult := '99' || CASE icuact WHEN 'D' THEN 'Record Deleted Successfully' WHEN 'U' THEN 'Record Updated Successfully' ELSE 'Record Saved Successfully' END;
+END $$;
+-- The selections a layout's fields are picked from, with the columns they retrieve in each segment.
+INSERT INTO zensatro.tblfiilookup VALUES ('Trade Date', 'tradedate', 'tradedate', 'tradedate', 'tradedate'),
+  ('Scrip Name', 'scripname', 'scripname', 'scripname', 'scripname'), ('Quantity', 'sum(qty)', 'scripname', 'sum(qty)', 'scripname');
+-- A client's layout, which the screen shows on opening (its selection grid takes its columns from the first layout).
+INSERT INTO zensatro.tblfiixls VALUES ('1', 'C001', 'Cash Segment', 'Scrip Name', 1, 'SCRIP', '', '', '', 'scripname', 'scripname', 1, 1);
+INSERT INTO zensatro.tblfiixlshead (cfirmnumber, cclientcode, csegment, nformatnumber, cfiletype) VALUES ('1', 'C001', 'Cash Segment', 1, 'XLS');
+
+-- Prospective Client Master: each firm's prospective clients (Pclimast, as the L&D query builder's
+-- getLDProspectiveClientMaster reads it); Delete lets a prospect go (deactive 1).
+CREATE TABLE IF NOT EXISTS zensatro.pclimast (assl_firm varchar(10), client_code varchar(20), client_name varchar(100),
+    recdate date DEFAULT current_date, deactive numeric DEFAULT 0);
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldprospectiveclient(OUT oresult varchar, IN icuact varchar, IN icfirm varchar,
+    IN icclientcode varchar, IN icclientname varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.pclimast WHERE assl_firm = icfirm AND client_code = icclientcode AND deactive = 0) THEN
+      oresult := '01Client Code already exists for this Firm';
+      RETURN;
+    END IF;
+    INSERT INTO zensatro.pclimast (assl_firm, client_code, client_name) VALUES (icfirm, icclientcode, icclientname);
+    oresult := '99Prospective Client Saved';
+  ELSIF icuact = 'D' THEN
+    UPDATE zensatro.pclimast SET deactive = 1 WHERE assl_firm = icfirm AND client_code = icclientcode;
+    oresult := '99Prospective Client Deleted';
+  ELSE
+    oresult := '01Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;

@@ -369,3 +369,140 @@ BEGIN
   END LOOP;
   oresult := '99Message Setting Saved Successfully';
 END $$;
+
+-- Company Parameter (frmParameter) reads the company's parameter row by the column names its load names
+-- (MainParameterZENSATRO in frmParameter.Members.vb and the names written in frmParameter.2.vb); those that
+-- tblparameter lacks are added here. The flags that the load reads with no null check start as 'N'.
+ALTER TABLE zensatro.tblparameter
+    ADD COLUMN IF NOT EXISTS auto_email varchar(4000),
+    ADD COLUMN IF NOT EXISTS auto_sms varchar(4000),
+    ADD COLUMN IF NOT EXISTS bankpennydrop varchar(4000),
+    ADD COLUMN IF NOT EXISTS branch_code varchar(4000),
+    ADD COLUMN IF NOT EXISTS branch_doc_ftp_name varchar(4000),
+    ADD COLUMN IF NOT EXISTS branch_doc_ftp_pwd varchar(4000),
+    ADD COLUMN IF NOT EXISTS branch_doc_main_host varchar(4000),
+    ADD COLUMN IF NOT EXISTS branch_main_port_number varchar(4000),
+    ADD COLUMN IF NOT EXISTS branch_name varchar(4000),
+    ADD COLUMN IF NOT EXISTS brok_cancell_days varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslbsebenid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslnsdlbsebenid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslnsdlbsedpid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslnsdlnsebenid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslnsdlnsedpid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslnsdlnsefbenid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslnsdlnsefdpid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslnsebenid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslnsedpid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslnsefbenid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslnsefdpid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdslposcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cer_serial_number varchar(4000),
+    ADD COLUMN IF NOT EXISTS chkldapauth varchar(4000) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS ckyc_allow_exp_sign varchar(4000),
+    ADD COLUMN IF NOT EXISTS ckyc_upload_empcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctxtldapdomain varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctxtldappath varchar(4000),
+    ADD COLUMN IF NOT EXISTS cybererror varchar(4000),
+    ADD COLUMN IF NOT EXISTS deafult_verify_userid varchar(4000),
+    ADD COLUMN IF NOT EXISTS detailspanchecking varchar(4000),
+    ADD COLUMN IF NOT EXISTS doc_server_ftpid varchar(4000),
+    ADD COLUMN IF NOT EXISTS doc_server_ftppwd varchar(4000),
+    ADD COLUMN IF NOT EXISTS doc_server_name varchar(4000),
+    ADD COLUMN IF NOT EXISTS doc_server_port varchar(4000),
+    ADD COLUMN IF NOT EXISTS dot_ex_comp_code varchar(4000),
+    ADD COLUMN IF NOT EXISTS dp_status_api_ipaddress_userid varchar(4000),
+    ADD COLUMN IF NOT EXISTS dp_status_api_pwd varchar(4000),
+    ADD COLUMN IF NOT EXISTS dp_status_api_url varchar(4000),
+    ADD COLUMN IF NOT EXISTS dummy_dp_mandatory varchar(4000),
+    ADD COLUMN IF NOT EXISTS dummyvalue varchar(4000),
+    ADD COLUMN IF NOT EXISTS egroupsecuritymandatory varchar(4000) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS email_domain_check varchar(4000),
+    ADD COLUMN IF NOT EXISTS email_verify varchar(4000),
+    ADD COLUMN IF NOT EXISTS email_verify_days varchar(4000),
+    ADD COLUMN IF NOT EXISTS enable_app_version_check varchar(4000),
+    ADD COLUMN IF NOT EXISTS enable_auto_scheduler varchar(4000),
+    ADD COLUMN IF NOT EXISTS enable_central_kyc varchar(4000),
+    ADD COLUMN IF NOT EXISTS enable_ckycr_uid_mandatory varchar(4000),
+    ADD COLUMN IF NOT EXISTS enable_dp_check_status varchar(4000),
+    ADD COLUMN IF NOT EXISTS enable_mail_merge_digital varchar(4000),
+    ADD COLUMN IF NOT EXISTS enable_nsdl_pan_module varchar(4000) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS enable_nsdl_pan_verify varchar(4000) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS enable_statc_bo_exp_id varchar(4000),
+    ADD COLUMN IF NOT EXISTS enablefatca varchar(4000),
+    ADD COLUMN IF NOT EXISTS encrypt_cdslfile varchar(4000),
+    ADD COLUMN IF NOT EXISTS fatca_itdrein varchar(4000),
+    ADD COLUMN IF NOT EXISTS fi_code varchar(4000),
+    ADD COLUMN IF NOT EXISTS first_holder_docid varchar(4000),
+    ADD COLUMN IF NOT EXISTS first_holder_page_no varchar(4000),
+    ADD COLUMN IF NOT EXISTS ignoredupdationformf varchar(4000) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS ipv_org_code varchar(4000),
+    ADD COLUMN IF NOT EXISTS keep_alive varchar(4000),
+    ADD COLUMN IF NOT EXISTS kra_doc_export varchar(4000),
+    ADD COLUMN IF NOT EXISTS kraanon varchar(4000),
+    ADD COLUMN IF NOT EXISTS main_doc_folder_path varchar(4000),
+    ADD COLUMN IF NOT EXISTS marginalacprefixsuffix varchar(4000),
+    ADD COLUMN IF NOT EXISTS margincbtc varchar(4000) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS mobile_verify varchar(4000),
+    ADD COLUMN IF NOT EXISTS ncdexpartycode varchar(4000),
+    ADD COLUMN IF NOT EXISTS non_individual_docid varchar(4000),
+    ADD COLUMN IF NOT EXISTS non_individual_page_no varchar(4000),
+    ADD COLUMN IF NOT EXISTS pan_api_version varchar(4000),
+    ADD COLUMN IF NOT EXISTS pan_verify_url varchar(4000),
+    ADD COLUMN IF NOT EXISTS panstatusrestrict varchar(4000),
+    ADD COLUMN IF NOT EXISTS partnershipetc varchar(4000) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS password varchar(4000),
+    ADD COLUMN IF NOT EXISTS passwordatleastoneupper varchar(4000) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS passwordpasswmandatory varchar(4000) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS passwordspecialchar varchar(4000) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS pdfpassword varchar(4000),
+    ADD COLUMN IF NOT EXISTS region_code varchar(4000),
+    ADD COLUMN IF NOT EXISTS relig_hostname varchar(4000),
+    ADD COLUMN IF NOT EXISTS relig_password varchar(4000),
+    ADD COLUMN IF NOT EXISTS relig_userid varchar(4000),
+    ADD COLUMN IF NOT EXISTS screen_tab_design varchar(4000),
+    ADD COLUMN IF NOT EXISTS second_holder_docid varchar(4000),
+    ADD COLUMN IF NOT EXISTS second_holder_page_no varchar(4000),
+    ADD COLUMN IF NOT EXISTS server_port varchar(4000),
+    ADD COLUMN IF NOT EXISTS service_url varchar(4000),
+    ADD COLUMN IF NOT EXISTS sms_key varchar(4000),
+    ADD COLUMN IF NOT EXISTS sponsor_bank_code varchar(4000),
+    ADD COLUMN IF NOT EXISTS statc_bo_exp_id varchar(4000),
+    ADD COLUMN IF NOT EXISTS sub_brok_setting varchar(4000),
+    ADD COLUMN IF NOT EXISTS third_holder_docid varchar(4000),
+    ADD COLUMN IF NOT EXISTS third_holder_page_no varchar(4000),
+    ADD COLUMN IF NOT EXISTS trans_after_kra varchar(4000),
+    ADD COLUMN IF NOT EXISTS ucc_check varchar(4000),
+    ADD COLUMN IF NOT EXISTS urn_number varchar(4000),
+    ADD COLUMN IF NOT EXISTS use_ftp_passive varchar(4000),
+    ADD COLUMN IF NOT EXISTS use_kra_doc_server varchar(4000),
+    ADD COLUMN IF NOT EXISTS user_id varchar(4000),
+    ADD COLUMN IF NOT EXISTS validate_email_mobile varchar(4000),
+    ADD COLUMN IF NOT EXISTS verification_flag_module varchar(4000),
+    ADD COLUMN IF NOT EXISTS welcome_screen varchar(4000);
+UPDATE zensatro.tblparameter SET csecuritydisclaimer = COALESCE(csecuritydisclaimer, ''), cbackofficensdl = COALESCE(cbackofficensdl, 'N');
+ALTER TABLE zensatro.tblparameter ADD COLUMN IF NOT EXISTS ndays numeric;
+
+-- Dishonor Entry Export (frmDishonorEntry): the clients' schemes and their bank cheques with their status (the
+-- schemes' return schemes and brokerage slabs are db/116's); one refundable cheque of client 1 (db/129's C0001),
+-- whose scheme returns to one with a BSE delivery and an NSE jobbing slab of firm 1.
+CREATE TABLE zensatro.tblstockspecific (ncommonclientnumber numeric, cschemecode varchar(20));
+CREATE TABLE zensatro.tblutispecificbank (ncommonclientnumber numeric, cchequenumber varchar(20), crecieptno varchar(20),
+    cdescription varchar(200), cchequestatus varchar(40), creversalbrokflag varchar(1) DEFAULT 'N');
+INSERT INTO zensatro.tblstockspecific (ncommonclientnumber, cschemecode) VALUES (1, 'SCH1');
+INSERT INTO zensatro.tblbrokscheme (cschemecode, cfirmnumber, crevertcschemecode) VALUES ('SCH1', '1', 'SCH0');
+INSERT INTO zensatro.tblutispecificbank (ncommonclientnumber, cchequenumber, crecieptno, cdescription, cchequestatus, creversalbrokflag)
+VALUES (1, '123456', 'R0001', 'REFUND', 'Cheque Refundable', 'N');
+INSERT INTO zensatro.tblbrokschemedel (cschemecode, cfirmnumber, cdeliverybrokcode, cexchcode, cgroupcode, nprouctcode)
+VALUES ('SCH0', '1', 'DB01', 'BSE', 'NM', 0);
+INSERT INTO zensatro.tblbrokschemejob (cschemecode, cfirmnumber, cjobbingbrokcode, cexchcode, cgroupcode, nprouctcode)
+VALUES ('SCH0', '1', 'JB01', 'NSE', 'NW', 0);
+
+-- sp_updateChequeStatus: after the export, the cheques of the option (their status) that were not yet reversed are
+-- marked reversed, so they leave the list.
+CREATE PROCEDURE zensatro.sp_updatechequestatus(OUT oresult varchar, icoption varchar, icfirmnumber varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+BEGIN
+  UPDATE zensatro.tblutispecificbank SET creversalbrokflag = 'Y'
+  WHERE cchequestatus = icoption AND creversalbrokflag = 'N';
+  oresult := '99Cheque Status Updated Successfully';
+END $$;

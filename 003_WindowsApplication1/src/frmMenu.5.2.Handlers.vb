@@ -94,27 +94,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoTeamLeaderAgent.Enabled = False
     End Sub
 
-    Private Sub mnuuticitymast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuuticitymast.ItemClick
-        MainformDisplay()
-        frmUtiCityMast.MdiParent = Me
-        frmUtiCityMast.Show()
-        Me.mnuuticitymast.Enabled = False
-    End Sub
-
-    Private Sub mnuutistatemaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutistatemaster.ItemClick
-        MainformDisplay()
-        frmUtiStateMast.MdiParent = Me
-        frmUtiStateMast.Show()
-        Me.mnuutistatemaster.Enabled = False
-    End Sub
-
-    Private Sub mnuuticountrymaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuuticountrymaster.ItemClick
-        MainformDisplay()
-        frmUtiCountryMast.MdiParent = Me
-        frmUtiCountryMast.Show()
-        Me.mnuuticountrymaster.Enabled = False
-    End Sub
-
     Private Sub mnuNorbenoAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoAgent.ItemClick
         MainformDisplay()
         frmidbiagentmast.MdiParent = Me
@@ -127,24 +106,6 @@ Partial Public Class frmMenu
         frmidbidealermast.MdiParent = Me
         frmidbidealermast.Show()
         Me.mnuNorbenoDealer.Enabled = False
-    End Sub
-
-    Private Sub mnuutioccupation_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutioccupation.ItemClick
-        MainformDisplay()
-        frmUtiOccuMast.MdiParent = Me
-        frmUtiOccuMast.Show()
-        Me.mnuutioccupation.Enabled = False
-    End Sub
-
-    Private Sub mnucompparameter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucompparameter.ItemClick
-        ' This mirrors mnCompany_ItemClick: the same group of items is disabled, with the
-        ' parameter screen in place of the company screen.
-        Me.mnCompany.Enabled = False
-        Me.mnumandatory.Enabled = False
-        Me.mnuResetDisplay.Enabled = False
-        frmParameter.MdiParent = Me
-        frmParameter.Show()
-        Me.mnucompparameter.Enabled = False
     End Sub
 
 

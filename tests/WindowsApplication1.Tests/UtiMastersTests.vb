@@ -1,0 +1,155 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports Masters = WindowsApplication1.Tests.OtherMastersTests
+
+' The UTI masters (group B-IDBI-UTI-masters) as frmMenu opens them for the seeded user after the HO login, driven
+' through their own toolbars against the local database (db/start.sh, db/127_uti_masters.sql). Needs an X display.
+Public Class UtiMastersTests
+
+    ''' <summary>
+    ''' One UTI master through its toolbar: add two records (each name one of its look-up's) and save each, find the
+    ''' first again with Browse, change its name and save, export the grid to the spreadsheet window, delete the
+    ''' second, exit.
+    ''' </summary>
+    <Theory>
+    <InlineData("mnuutibank", "frmUtiBankMast", "ntxtBankCode", "ctxtBankName", "tblutibankmast", "nbankcode", "cbankname", "HDFC", "CANARA", "AXIS")>
+    <InlineData("mnuuticitymast", "frmUtiCityMast", "ntxtUTICityCode", "ctxtUTICityName", "tbluticitymast", "ncitycode", "ccityname", "MUMBAI", "PUNE", "CHENNAI")>
+    <InlineData("mnuuticountrymaster", "frmUtiCountryMast", "ntxtCountryCode", "ctxtCountryName", "tbluticountrymast", "ncountrycode", "ccountryname", "INDIA", "SINGAPORE", "JAPAN")>
+    <InlineData("mnuutioccupation", "frmUtiOccuMast", "ntxtOccupationCode", "ctxtOccupationName", "tblutioccupationmast", "noccupationcode", "coccupationname", "SERVICE", "BUSINESS", "PROFESSIONAL")>
+    <InlineData("mnuutistatemaster", "frmUtiStateMast", "ntxtStateCode", "ctxtStateName", "tblutistatemast", "nstatecode", "cstatename", "MAHARASHTRA", "KARNATAKA", "GOA")>
+    <InlineData("mnuutitaxsubstatus", "frmUtiTaxStMast", "ntxtStatusCode", "ctxtStatusName", "tblutitaxstatusmast", "ntaxstatuscode", "ctaxstatusname", "INDIVIDUAL", "HUF", "PARTNERSHIP")>
+    <InlineData("mnuUTISuspensionMaster", "frmUTISuspensionMaster", "ctxtSuspensionCode", "ctxtReason", "tblutisuspension", "csuspensioncode", "creason", "Death of holder", "Court order", "Death of sole holder")>
+    Public Sub MasterAddsFindsModifiesExportsAndDeletesThroughItsToolbar(item As String, screenName As String, codeBox As String, nameBox As String, table As String,
+                                                                      codeColumn As String, nameColumn As String, firstName As String, secondName As String, changedName As String)
+        Dim opened = Masters.Opened(item, screenName)
+        Dim screen = opened.Screen
+        Try
+            For Each row In {("11", firstName), ("12", secondName)}
+                Masters.Click(screen, "Add")
+                Masters.Type(screen, codeBox, row.Item1)
+                Masters.Type(screen, nameBox, row.Item2)
+                Dim saved = Masters.Click(screen, "Save")
+                Assert.True(saved.Count = 2 AndAlso saved(1).Contains("Saved"), String.Join("|", saved))
+            Next
+            Dim stored = Masters.Rows($"select {nameColumn} from {table} where {codeColumn} in ('11', '12') order by {codeColumn}")
+            Assert.Equal({firstName, secondName}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+
+            Masters.Click(screen, "Browse", pick:="11")
+            Assert.Equal("11", CStr(Masters.Member(screen, codeBox).Text))
+            Assert.Equal(firstName, CStr(Masters.Member(screen, nameBox).Text).Trim())
+
+            Masters.Click(screen, "Edit")
+            Masters.Type(screen, nameBox, changedName)
+            Dim changed = Masters.Click(screen, "Save")
+            Assert.True(changed.Count = 2 AndAlso changed(1).Contains("Updated"), String.Join("|", changed))
+            Assert.Equal(changedName, CStr(Masters.Rows($"select {nameColumn} from {table} where {codeColumn} = '11'").Rows(0)(0)))
+
+            Dim exported = Masters.Click(screen, "Excel")
+            Assert.Contains(changedName, exported)
+
+            Masters.Click(screen, "Browse", pick:="12")
+            Masters.Click(screen, "Delete")
+            Assert.Equal(0, Masters.Rows($"select 1 from {table} where {codeColumn} = '12'").Rows.Count)
+
+            Masters.Click(screen, "Exit")
+            Assert.True(screen.IsDisposed)
+            Assert.True(opened.Button.Enabled)
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+
+    <Fact>
+    Public Sub EmptyCodeShowsTheScreensOwnMessage()
+        Dim opened = Masters.Opened("mnuutibank", "frmUtiBankMast")
+        Try
+            Masters.Click(opened.Screen, "Add")
+            ' The user leaves the code empty and goes on to the name (the code box takes the focus back, and the
+            ' empty name left behind is told next).
+            Dim shown = Masters.Doing(Sub() CType(Masters.Member(opened.Screen, "ctxtBankName"), Control).Focus(), DialogResult.OK)
+            Assert.Equal("Master Code Cannot be Blank", shown.First())
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>On a Branch login the UTI state master adds, finds and deletes a state through the service's host.</summary>
+    <Fact>
+    Public Sub BranchLoginSavesFindsAndDeletesThroughTheService()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = Masters.Opened("mnuutistatemaster", "frmUtiStateMast", branch:=True)
+                Dim screen = opened.Screen
+                Masters.Click(screen, "Add")
+                Masters.Type(screen, "ntxtStateCode", "21")
+                Masters.Type(screen, "ctxtStateName", "KARNATAKA")
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Masters.Click(screen, "Save"))
+                Assert.Equal("KARNATAKA", CStr(Masters.Rows("select cstatename from tblutistatemast where nstatecode = 21").Rows(0)(0)))
+
+                Masters.Click(screen, "Browse", pick:="21")
+                Assert.Equal("KARNATAKA", CStr(Masters.Member(screen, "ctxtStateName").Text))
+                Masters.Click(screen, "Delete")
+                Assert.Equal(0, Masters.Rows("select 1 from tblutistatemast where nstatecode = 21").Rows.Count)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then Masters.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>SIP details opens from its menu item; Add gives the new plan the next SIP reference number.</summary>
+    <Fact>
+    Public Sub SipDetailsOpensAndAddGivesTheNextReferenceNumber()
+        Dim opened = Masters.Opened("mnuSIPclientDetails", "frmSIPclientDetails")
+        Try
+            Dim before = CLng(Masters.Rows("select last_value + case when is_called then 1 else 0 end from zensatro.seqrefnumber").Rows(0)(0))
+            Masters.Click(opened.Screen, "Add")
+            Assert.Equal(CStr(before), CStr(Masters.Member(opened.Screen, "ctxtSIPrefno").Text))
+            Assert.Equal("Monthly", CStr(Masters.Member(opened.Screen, "ctxtFreqauncy").Text))
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The RM master through its toolbar: Add gives the next employee code, the RM is saved, found again with
+    ''' Browse, renamed and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub RmMasterAddsFindsModifiesAndDeletesThroughItsToolbar()
+        Dim opened = Masters.Opened("mnuUTIRMMaster", "FrmutiRmmaster")
+        Dim screen = opened.Screen
+        Try
+            Masters.Click(screen, "Add")
+            Assert.Equal("1", CStr(Masters.Member(screen, "ctxtEmployeeCode").Text))
+            Masters.Type(screen, "ctxtEmployeeName", "Asha")
+            Masters.Type(screen, "ctxtEmployeeType", "RM")
+            Masters.Type(screen, "ctxtPANNumber", "ABCDE1234F")
+            CType(Masters.Member(screen, "CbBranchcode"), DevExpress.XtraEditors.BaseEdit).EditValue = "HO"
+            CType(Masters.Member(screen, "CbZone"), DevExpress.XtraEditors.BaseEdit).EditValue = "WEST"
+            Masters.Type(screen, "ctxtDepartment", "Sales")
+            CType(Masters.Member(screen, "dtxtJoiningDate"), DevExpress.XtraEditors.BaseEdit).EditValue = New Date(2024, 4, 1)
+            CType(Masters.Member(screen, "dtxtRelievingdate"), DevExpress.XtraEditors.BaseEdit).EditValue = New Date(2026, 3, 31)
+            Dim saved = Masters.Click(screen, "Save")
+            Assert.True(saved.Any(Function(m) m.Contains("Saved")), String.Join("|", saved))
+            Assert.Equal("Asha", CStr(Masters.Rows("select crmname from tblrmutimaster where crmcode = '1'").Rows(0)(0)))
+
+            Masters.Click(screen, "Browse", pick:="1")
+            Assert.Equal("Asha", CStr(Masters.Member(screen, "ctxtEmployeeName").Text))
+            Masters.Click(screen, "Edit")
+            Masters.Type(screen, "ctxtEmployeeName", "Ravi")
+            Dim changed = Masters.Click(screen, "Save")
+            Assert.True(changed.Any(Function(m) m.Contains("Updated")), String.Join("|", changed))
+            Assert.Equal("Ravi", CStr(Masters.Rows("select crmname from tblrmutimaster where crmcode = '1'").Rows(0)(0)))
+
+            Masters.Click(screen, "Delete")
+            Assert.Equal(0, Masters.Rows("select 1 from tblrmutimaster where crmcode = '1'").Rows.Count)
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+End Class
