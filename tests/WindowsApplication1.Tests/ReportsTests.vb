@@ -108,7 +108,9 @@ Public Class ReportsTests
     ''' <summary>The report items that open frmRptAll, with the report index each handler gives it.</summary>
     Public Shared ReadOnly Property RptAllItems As TheoryData(Of String, Integer)
         Get
-            Return New TheoryData(Of String, Integer) From {{"mnurptclient", 1}, {"mnurptverify", 2}, {"mnurptnverify", 3}, {"mnuRptInventory", 26}, {"mnuUserlistReport", 36}}
+            Return New TheoryData(Of String, Integer) From {{"mnurptclient", 1}, {"mnurptverify", 2}, {"mnurptnverify", 3}, {"mnuRptInventory", 26}, {"mnuUserlistReport", 36},
+                {"mnuRptUserGroupProfile", 35}, {"mnuUserOracleAudit", 39}, {"mnurptFATCA", 48}, {"mnurptageing", 30}, {"mnuCDDClientDetilsRpt", 51},
+                {"mnuRptStateChargesReport", 63}, {"mnuRptUTIBankStatus", 56}, {"mnuRptUtiUIDAuth", 54}, {"mnuRptutiCIP", 53}, {"mnurptInwardDetails", 49}, {"mnurptTeleAuditor", 47}}
         End Get
     End Property
 
@@ -195,7 +197,9 @@ Public Class ReportsTests
     ''' <summary>The report items that open frmcomrpt, with the report index each handler gives it.</summary>
     Public Shared ReadOnly Property ComRptItems As TheoryData(Of String, Integer)
         Get
-            Return New TheoryData(Of String, Integer) From {{"mnuutireport1", 4}, {"mnuutireport2", 5}, {"mnuutireport3", 6}, {"mnuutireport4", 20}, {"mnurptduplicatemobile", 24}, {"mnurptduplicateemail", 25}}
+            Return New TheoryData(Of String, Integer) From {{"mnuutireport1", 4}, {"mnuutireport2", 5}, {"mnuutireport3", 6}, {"mnuutireport4", 20}, {"mnurptduplicatemobile", 24}, {"mnurptduplicateemail", 25},
+                {"mnuidbiclientdetails", 11}, {"mnurptUCCExport", 46}, {"mnurptkra", 29}, {"mnurptutifatca", 31}, {"mnurptutipoa", 27}, {"mnurptutisa", 28}, {"mnuutireport11", 17},
+                {"mnuutireport13", 18}, {"mnuutireport6", 8}, {"mnuutirpt10", 10}, {"mnuutirpt11", 9}, {"mnuutirpt12", 7}, {"mnuutirpt7", 19}, {"mnuutirpt8", 16}, {"mnuutirpt9", 15}}
         End Get
     End Property
 
