@@ -43,10 +43,16 @@ Public Class AdminUtilitiesTests
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                   If LoginTests.StoppingThumbnails(f) Then Continue For
+                               Dim open = Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList().Where(Function(x) Not LoginTests.StoppingThumbnails(x)).ToList()
+                               ' A file dialog that answers its Save with a message (its folder is missing) is cancelled.
+                               Dim stuck = file IsNot Nothing AndAlso open.Count > 1 AndAlso open.Any(Function(x) AllControls(x).OfType(Of ComboBox)().Any())
+                               For Each f In open
                                    ' Mono's message box draws its text, which it holds in msgbox_text.
                                    Dim name = AllControls(f).OfType(Of ComboBox)().FirstOrDefault()
+                                   If stuck AndAlso name IsNot Nothing Then
+                                       f.Close()
+                                       Continue For
+                                   End If
                                    If file IsNot Nothing AndAlso name IsNot Nothing Then
                                        name.Text = file
                                        AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save").PerformClick()
@@ -729,9 +735,12 @@ Public Class AdminUtilitiesTests
 
     <Fact>
     Public Sub DishonorEntryListsTheRefundableChequesExportsTheirBrokerageAndMarksThemReversed()
+        ' The folder stays: the file dialog opens next time in the folder it saved to last.
         Dim folder = Path.Combine(Path.GetTempPath(), "dishonour-export")
-        If Directory.Exists(folder) Then Directory.Delete(folder, True)
         Directory.CreateDirectory(folder)
+        For Each old In Directory.GetFiles(folder)
+            File.Delete(old)
+        Next
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim screen = Open(Of WindowsApplication1.frmDishonorEntry)(menu, "mnuDishonorExport")
@@ -754,7 +763,9 @@ Public Class AdminUtilitiesTests
                 f.Dispose()
             Next
             menu.Dispose()
-            Directory.Delete(folder, True)
+            For Each written In Directory.GetFiles(folder)
+                File.Delete(written)
+            Next
         End Try
     End Sub
 
