@@ -204,3 +204,139 @@ INSERT INTO zensatro.tblclupdateaudit (ntrannumber, ncommonclientnumber, cpcrreq
 (101, 1, 'PCR0001', 'S', 'D', 'CCMADMIN', current_date - 2 + time '15:00', '127.0.0.1'),
 (101, 1, 'PCR0001', 'D', 'V', 'CCMADMIN', current_date - 1 + time '11:00', '127.0.0.1'),
 (102, 2, 'PCR0002', ' ', 'A', 'CCMADMIN', current_date + time '09:30', '127.0.0.1');
+
+-- The common report's audit and log reports (frmRptAll's Refresh through clsReport): Re-KYC data updates, PAN
+-- verification, the clients' documents, the SMS and e-mail log, the user, group, profile, logon and inward audits.
+CREATE TABLE IF NOT EXISTS zensatro.tblreekycdata (nindex numeric, cbackofficecode varchar(4000), nrequestid numeric,
+    coption varchar(4000), cfieldname varchar(4000), cfieldvalue varchar(4000), ddate timestamp);
+CREATE TABLE IF NOT EXISTS zensatro.tblpanreturncodelookup (creturncode varchar(4000), cdescription varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblpanstatuscodelookup (cstatuscode varchar(4000), cdescription varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblpanverifydet (cpantitle varchar(4000), cfirstname varchar(4000),
+    cmiddlename varchar(4000), clastname varchar(4000), cpannumber varchar(4000), creturncode varchar(4000),
+    cstatuscode varchar(4000), cnameoncard varchar(4000), dlastupdatedate timestamp, dverifydate timestamp);
+ALTER TABLE zensatro.tblcmcldocimages ADD COLUMN IF NOT EXISTS cdocumentdescription varchar(4000),
+    ADD COLUMN IF NOT EXISTS dscandate date, ADD COLUMN IF NOT EXISTS cexporttype varchar(1),
+    ADD COLUMN IF NOT EXISTS nholder integer;
+CREATE TABLE IF NOT EXISTS zensatro.tblsmsemaillog (ncommonclientnumber numeric, csmsemailflag varchar(4000),
+    cemailmobile varchar(4000), nsmsprovider numeric, cmessagedesc varchar(4000), nsmsreturnstatus numeric,
+    dsentdate timestamp, csendbyuser varchar(4000), creturnmessage varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblutiuseraudit (cuserid varchar(4000), oldcusername varchar(4000),
+    newcusername varchar(4000), oldcloginstatus varchar(4000), newcloginstatus varchar(4000),
+    olddcreateddate timestamp, newdcreateddate timestamp, oldccreatedby varchar(4000), dmoddate timestamp,
+    cusername varchar(4000), cmachineip varchar(4000), oldcuserlevel varchar(4000), newcuserlevel varchar(4000),
+    oldcdepartment varchar(4000), newcdepartment varchar(4000), oldcgroupid varchar(4000), newcgroupid varchar(4000),
+    oldcuserlock varchar(4000), newcuserlock varchar(4000), oldcuserbranch varchar(4000), newcuserbranch varchar(4000),
+    oldcuserbankid varchar(4000), newcuserbankid varchar(4000), oldcuseremailid varchar(4000),
+    newcuseremailid varchar(4000), oldcuseridstatus varchar(4000), newcuseridstatus varchar(4000),
+    olddapproveddate timestamp, oldcapprovedby varchar(4000), oldcapproved varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblutigroupaudit (cgroupid varchar(4000), oldcmenurole varchar(4000),
+    newcmenurole varchar(4000), oldnmenuroleindex numeric, newnmenuroleindex numeric, dmoddate timestamp,
+    cusername varchar(4000), cmachineip varchar(4000), oldcapproved varchar(4000), newcapproved varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblutioraprofileaudit (cprofileid varchar(4000), oldcfaillogattempt varchar(4000),
+    newcfaillogattempt varchar(4000), oldcpwdlifetime varchar(4000), newcpwdlifetime varchar(4000),
+    oldcpwdreusetime varchar(4000), newcpwdreusetime varchar(4000), oldcpwdreusemax varchar(4000),
+    newcpwdreusemax varchar(4000), oldcpwdlocktime varchar(4000), newcpwdlocktime varchar(4000),
+    oldcpwdgracetime varchar(4000), newcpwdgracetime varchar(4000), oldnminpswlength numeric, newnminpswlength numeric,
+    oldcconcurrentsession varchar(4000), newcconcurrentsession varchar(4000), dmoddate timestamp,
+    cmachineip varchar(4000), cusername varchar(4000), oldcapproved varchar(4000), newcapproved varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblparameteraudit (oldcpswdalphanum varchar(4000), newcpswdalphanum varchar(4000),
+    oldcpswdupperlower varchar(4000), newcpswdupperlower varchar(4000), oldcpswdspecialchar varchar(4000),
+    newcpswdspecialchar varchar(4000), dmoddate timestamp, cmachineip varchar(4000), cusername varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblclientinwardaudit (nserialno numeric, cclientcode varchar(4000),
+    oldnentrymethod integer, newnentrymethod integer, oldcsendrecflag varchar(1), newcsendrecflag varchar(1),
+    newdstatusdate timestamp, olddentrydate timestamp, newdentrydate timestamp, dmoddate timestamp,
+    cusername varchar(4000));
+
+INSERT INTO zensatro.tblreekycdata (nindex, cbackofficecode, nrequestid, coption, cfieldname, cfieldvalue, ddate)
+VALUES (1, 'OWN0001', 501, 'M', 'MOBILE', '9800000011', now());
+INSERT INTO zensatro.tblpanreturncodelookup (creturncode, cdescription) VALUES ('1', 'SUCCESS');
+INSERT INTO zensatro.tblpanstatuscodelookup (cstatuscode, cdescription) VALUES ('E', 'EXISTING AND VALID');
+INSERT INTO zensatro.tblpanverifydet (cpantitle, cfirstname, cmiddlename, clastname, cpannumber, creturncode,
+    cstatuscode, cnameoncard, dlastupdatedate, dverifydate) VALUES
+('SHRI', 'VIKRAM', '', 'DESAI', 'ABCPD5678L', '1', 'E', 'VIKRAM DESAI', now(), now());
+INSERT INTO zensatro.tblcmcldocimages (ncommonclientnumber, cdocumentdescription, dscandate, cexporttype, nholder)
+VALUES (2, 'PAN CARD', now(), 'N', 1);
+INSERT INTO zensatro.tblsmsemaillog (ncommonclientnumber, csmsemailflag, cemailmobile, nsmsprovider, cmessagedesc,
+    nsmsreturnstatus, dsentdate, csendbyuser, creturnmessage) VALUES
+(1, 'S', '9800000001', 1, 'ACCOUNT OPENED', 0, now(), 'CCMADMIN', 'DELIVERED');
+INSERT INTO zensatro.tblutiuseraudit (cuserid, oldcusername, newcusername, oldcloginstatus, newcloginstatus,
+    olddcreateddate, newdcreateddate, oldccreatedby, dmoddate, cusername, cmachineip) VALUES
+('OPERATOR1', 'OPERATOR ONE', 'OPERATOR FIRST', 'N', 'N', now(), now(), 'CCMADMIN', now(), 'CCMADMIN', '127.0.0.1');
+INSERT INTO zensatro.tblutigroupaudit (cgroupid, oldcmenurole, newcmenurole, oldnmenuroleindex, newnmenuroleindex,
+    dmoddate, cusername, cmachineip) SELECT 'GRP01', ' ', 'R', NULL, nroleindex, now(), 'CCMADMIN', '127.0.0.1'
+    FROM zensatro.tblcmroleslookup ORDER BY nroleindex LIMIT 1;
+INSERT INTO zensatro.tblutioraprofileaudit (cprofileid, oldcfaillogattempt, newcfaillogattempt, oldnminpswlength,
+    newnminpswlength, dmoddate, cmachineip, cusername) VALUES ('DEFAULT', '3', '5', 8, 8, now(), '127.0.0.1', 'CCMADMIN');
+INSERT INTO zensatro.tblclientinwardaudit (nserialno, cclientcode, oldnentrymethod, newnentrymethod, oldcsendrecflag,
+    newcsendrecflag, newdstatusdate, olddentrydate, newdentrydate, dmoddate, cusername) VALUES
+(1, 'C0002', 2, 3, 'S', 'R', now(), now(), now(), now(), 'CCMADMIN');
+-- TRIM of a count (the not verified clients' document count): db/120's btrim of a number, for a bigint, which
+-- PostgreSQL would otherwise find in numeric, timestamp and date alike.
+CREATE FUNCTION zensatro.btrim(bigint) RETURNS text LANGUAGE sql IMMUTABLE AS $$ SELECT $1::text $$;
+
+-- The client bank details (LD bank rows paired with the DP bank rows), the CKYC modifications with the KRA entity of
+-- the holder, and the users' logons (Oracle's failed logons, DBA_AUDIT_SESSION, are none here).
+ALTER TABLE zensatro.tblldcldpbank ADD COLUMN IF NOT EXISTS cdefaultmode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbankaccountnumber varchar(4000), ADD COLUMN IF NOT EXISTS cbankcode varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblldclbankdetails (ncommonclientnumber numeric, cfirmnumber varchar(4000),
+    cbankcode varchar(4000), cbankname varchar(4000), cbankaccountnumber varchar(4000), cifsccode varchar(4000),
+    cbranchcode varchar(4000), nbankaccounttype integer);
+CREATE TABLE IF NOT EXISTS zensatro.tblldclbankdetailsaudit (ncommonclientnumber numeric, cfirmnumber varchar(4000),
+    dmoddate timestamp);
+CREATE TABLE IF NOT EXISTS zensatro.tblckycupdated (nedittrannumber numeric, ncommonclientnumber numeric,
+    nholder integer, dupdatedon timestamp, cmaker varchar(4000), cstatusflag varchar(4000),
+    cnameupdateflag varchar(4000), centityupdateflag varchar(4000), caddresschangeflag varchar(4000),
+    ccontactchangeflag varchar(4000), cipvupdateflag varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblccmkracldetails (ncommonclientnumber numeric, nholder integer,
+    centitycode varchar(4000));
+CREATE TABLE IF NOT EXISTS zensatro.tblaudituserlogon (cusername varchar(4000), cmachineip varchar(4000),
+    chost varchar(4000), dlogonday timestamp, dlogoffday timestamp, nelapsedminutes numeric);
+CREATE VIEW public.dba_audit_session AS
+SELECT NULL::varchar AS username, NULL::varchar AS userhost, NULL::timestamp AS timestamp,
+       NULL::timestamp AS logoff_time, 0::numeric AS returncode WHERE false;
+GRANT SELECT ON public.dba_audit_session TO PUBLIC;
+-- Oracle's DECODE with four search/result pairs and a default (the CKYC holder), beyond db/120's four without one.
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text,
+                                s4 anyelement, r4 text, otherwise text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
+              WHEN expr IS NOT DISTINCT FROM s2 OR (expr IS NULL AND s2::text = '') THEN r2
+              WHEN expr IS NOT DISTINCT FROM s3 OR (expr IS NULL AND s3::text = '') THEN r3
+              WHEN expr IS NOT DISTINCT FROM s4 OR (expr IS NULL AND s4::text = '') THEN r4
+              ELSE otherwise END
+$$;
+
+UPDATE zensatro.tblldcldpbank SET cdefaultmode = 'NEFT', cbankaccountnumber = '30010001', cbankcode = 'SBI'
+ WHERE ncommonclientnumber = 1;
+INSERT INTO zensatro.tblldclbankdetails (ncommonclientnumber, cfirmnumber, cbankcode, cbankname, cbankaccountnumber,
+    cifsccode, cbranchcode, nbankaccounttype) VALUES (1, 'F01', 'SBI', 'STATE BANK', '30010001', 'SBIN0000001', 'FORT', 1);
+INSERT INTO zensatro.tblckycupdated (nedittrannumber, ncommonclientnumber, nholder, dupdatedon, cmaker, cstatusflag,
+    cnameupdateflag) VALUES (701, 2, 1, now(), 'CCMADMIN', 'U', 'Y');
+INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, centitycode) VALUES (2, 1, 'CVLKRA');
+INSERT INTO zensatro.tblaudituserlogon (cusername, cmachineip, chost, dlogonday, dlogoffday, nelapsedminutes) VALUES
+('OPERATOR1', '127.0.0.2', 'BRANCHPC', now() - interval '1 hour', now(), 60);
+
+-- The CDD client audit: each change of a client's CDD details (PAN, type, risk, reviews, approval) with its old and
+-- new value, user and machine.
+CREATE TABLE IF NOT EXISTS zensatro.tblclcdddetailsaudit (ncommonclientnumber numeric, oldcpannumber varchar(4000),
+    newcpannumber varchar(4000), oldctype varchar(4000), newctype varchar(4000), oldcentitycode varchar(4000),
+    newcentitycode varchar(4000), olddcddopendate timestamp, newdcddopendate timestamp, oldcclientcode varchar(4000),
+    newcclientcode varchar(4000), oldcclientname varchar(4000), newcclientname varchar(4000),
+    oldcclientstatus varchar(4000), newcclientstatus varchar(4000), olddaccountopendon timestamp,
+    newdaccountopendon timestamp, oldcuccclientcategory varchar(4000), newcuccclientcategory varchar(4000),
+    oldcbranchname varchar(4000), newcbranchname varchar(4000), olddreviewdate timestamp, newdreviewdate timestamp,
+    olddnextreviewdate timestamp, newdnextreviewdate timestamp, oldcrisktype varchar(4000),
+    newcrisktype varchar(4000), oldcpepflag varchar(4000), newcpepflag varchar(4000), oldcpeppan varchar(4000),
+    newcpeppan varchar(4000), oldcriskreason1 varchar(4000), newcriskreason1 varchar(4000),
+    oldcsarremark varchar(4000), newcsarremark varchar(4000), oldcdeticaremark varchar(4000),
+    newcdeticaremark varchar(4000), oldncurrentaum numeric, newncurrentaum numeric, oldcreviewedby varchar(4000),
+    newcreviewedby varchar(4000), oldcapprovedby varchar(4000), newcapprovedby varchar(4000),
+    oldcapprovedesignation varchar(4000), newcapprovedesignation varchar(4000), olddapprovaldate timestamp,
+    newdapprovaldate timestamp, oldccategorychangepanflag varchar(4000), newccategorychangepanflag varchar(4000),
+    oldccategorychangepan varchar(4000), newccategorychangepan varchar(4000), oldcoldrisktype varchar(4000),
+    newcoldrisktype varchar(4000), olddchangesdate timestamp, newdchangesdate timestamp,
+    oldcdocumentsubmitted varchar(4000), newcdocumentsubmitted varchar(4000), dmoddate timestamp,
+    cusername varchar(4000), cmachineip varchar(4000));
+INSERT INTO zensatro.tblclcdddetailsaudit (ncommonclientnumber, oldcpannumber, newcpannumber, oldcrisktype,
+    newcrisktype, olddaccountopendon, newdaccountopendon, dmoddate, cusername, cmachineip) VALUES
+(1, 'ABCPR1234K', 'ABCPR1234K', 'LOW', 'HIGH', now(), now(), now(), 'CCMADMIN', '127.0.0.1');
