@@ -318,7 +318,7 @@ Public Class LdBrokerageTests
                 ' Leaving the firm fills the grids: a row for each book group of its exchange and product.
                 AnsweringYes(Sub()
                                  Click(manager, "Add")
-                                 Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtSchemeCode").Text = "SCH1"
+                                 Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtSchemeCode").Text = "SCH7"
                                  desc.Text = "RETAIL SCHEME"
                                  firm.Focus()
                                  firm.EditValue = "1"
@@ -330,12 +330,12 @@ Public Class LdBrokerageTests
                 Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwlddeliverybrokerage").SetRowCellValue(0, "CDELIVERYBROKCODE", "DEL01")
                 Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, AnsweringYes(Sub() Click(manager, "Save")))
                 Assert.Equal(4, ftp.Received.Count)
-                Assert.Equal("JOB01", Scalar("SELECT string_agg(cjobbingbrokcode, ',') FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH1'"))
-                Assert.Equal("DEL01", Scalar("SELECT string_agg(cdeliverybrokcode, ',') FROM zensatro.tblbrokschemedel WHERE cschemecode = 'SCH1'"))
+                Assert.Equal("JOB01", Scalar("SELECT string_agg(cjobbingbrokcode, ',') FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH7'"))
+                Assert.Equal("DEL01", Scalar("SELECT string_agg(cdeliverybrokcode, ',') FROM zensatro.tblbrokschemedel WHERE cschemecode = 'SCH7'"))
 
                 ' Browse finds it again and shows it.
                 desc.Text = ""
-                OtherMastersTests.Doing(Sub() Click(manager, "Browse"), pick:="SCH1")
+                OtherMastersTests.Doing(Sub() Click(manager, "Browse"), pick:="SCH7")
                 Assert.Equal("RETAIL SCHEME", desc.Text)
                 Assert.Equal("JOB01", CStr(jobbing.GetRowCellValue(0, "CJOBBINGBROKCODE")).Trim())
 
@@ -345,12 +345,12 @@ Public Class LdBrokerageTests
                                      End Sub)
                 jobbing.SetRowCellValue(1, "CJOBBINGBROKCODE", "JOB01")
                 Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, AnsweringYes(Sub() Click(manager, "Save")))
-                Assert.Equal(25D, Scalar("SELECT nacopcharges FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH1'"))
-                Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH1'"))
+                Assert.Equal(25D, Scalar("SELECT nacopcharges FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH7'"))
+                Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH7'"))
 
                 Assert.Contains("Master Details Deleted Successfully", AnsweringYes(Sub() Click(manager, "Delete")))
-                Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH1'"))
-                Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH1'"))
+                Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH7'"))
+                Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH7'"))
             Finally
                 LoginTests.Answering(Sub()
                                          screen.Dispose()
