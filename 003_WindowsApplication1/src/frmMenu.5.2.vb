@@ -392,6 +392,20 @@ Partial Public Class frmMenu
         Me.mnuNorbenoDST.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoTeamleaderdst_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamleaderdst.ItemClick
+        MainformDisplay()
+        frmidbiteamleaderdstmast.MdiParent = Me
+        frmidbiteamleaderdstmast.Show()
+        Me.mnuNorbenoTeamleaderdst.Enabled = False
+    End Sub
+
+    Private Sub mnuNorbenoICMSDst_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoICMSDst.ItemClick
+        MainformDisplay()
+        frmidbiicmsdstmast.MdiParent = Me
+        frmidbiicmsdstmast.Show()
+        Me.mnuNorbenoICMSDst.Enabled = False
+    End Sub
+
 
     Private Sub mnucompparameter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucompparameter.ItemClick
         ' This mirrors mnCompany_ItemClick: the same group of items is disabled, with the
