@@ -181,3 +181,13 @@ BEGIN
   CALL zensatro.sp_utirmmaster(oresult, icuact, icrmcode, icrmname, icrmtype, icpannumber, icbranchname, iczone, icdepartment,
                                idjoiningdate, idreleiveddate);
 END $$;
+
+-- NACH registration entry (frmNachRegistrationEntry): the clients' NACH mandates that Browse lists and a client's
+-- display reads.
+CREATE TABLE zensatro.tblnachregentry (
+  ncommonclientnumber numeric PRIMARY KEY, cucccode varchar(20), capplicantname varchar(100), cclientname varchar(100),
+  cemailid varchar(100), ccontactno varchar(20), cbankacholdername varchar(100), cbankname varchar(100), cbankacno varchar(30),
+  cbranchname varchar(100), cbankaccounttype varchar(10), cbankmicrcode varchar(20), crtgsname varchar(100), cumrn varchar(30),
+  cutilitycode varchar(30), csponserbankcode varchar(20), namount numeric, dstartdate date, denddate date, cfrequency varchar(30),
+  cdebittype varchar(30), crefno1 varchar(30), crefno2 varchar(30), cuntilcancel varchar(1), cnoofinstallment varchar(5),
+  cifsccode varchar(20), cstatus varchar(20), cstatusremark varchar(100), dactivationdate date);

@@ -57,4 +57,29 @@ Partial Class frmNachRegistrationEntry
     Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
     Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
     Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents stbarstatus As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem2 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents barStaticItemfrmInwardDate As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem3 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents stbarMaker As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents leBankActype As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LayoutControlItem26 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents FilteringUIContext1 As DevExpress.Utils.Filtering.FilteringUIContext
+    Friend WithEvents DxValidationProvider1 As CCMDXValidationProvider
+    Friend WithEvents DxValidationProvider2 As DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider
+    Friend WithEvents imgNachrRegEntry As DevExpress.Utils.ImageCollection
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents CboStatus As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtRemark As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem27 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem28 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents lblModdate As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents dModdate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents EmptySpaceItem3 As DevExpress.XtraLayout.EmptySpaceItem
+    ''' The fields below are Private, since Dim at class level is Private. They are not WithEvents,
 End Class

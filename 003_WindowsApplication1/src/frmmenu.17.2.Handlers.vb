@@ -186,17 +186,6 @@ Partial Public Class frmMenu
         mnuImpUTIuidFile.Enabled = False
     End Sub
 
-    Private Sub MnuNachRegEntry_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MnuNACHRegEntry.ItemClick
-        Dim pnAction As String = "NACHREGENTRY"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        frmNachRegistrationEntry.MdiParent = Me
-        frmNachRegistrationEntry.Show()
-        MnuNACHRegEntry.Enabled = False
-    End Sub
-
     Private Sub mnuRemisierDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRemisierDetails.ItemClick
         Dim pnAction As String = "REMISSIERBRANCH"
         Dim pnReason As String = ""

@@ -117,4 +117,15 @@ Partial Public Class frmMenu
         mnuUTIRMMaster.Enabled = False
     End Sub
 
+    Private Sub MnuNachRegEntry_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MnuNACHRegEntry.ItemClick
+        Dim pnAction As String = "NACHREGENTRY"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+        frmNachRegistrationEntry.MdiParent = Me
+        frmNachRegistrationEntry.Show()
+        MnuNACHRegEntry.Enabled = False
+    End Sub
+
 End Class

@@ -344,6 +344,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property PopupBorderStyle As PopupBorderStyles
         Public Property TouchUIMaxValue As Date
         Public Property TouchUIMinValue As Date
+        Public Property AllowGlyphSkinning As DefaultBoolean
+        Public ReadOnly Property ContextImageOptions As New EditorButtonImageOptions
     End Class
 
     Public Class CalendarAppearance

@@ -133,6 +133,7 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property Image As Image
         Public Property Location As XtraEditors.ImageLocation
         Public Property ImageIndex As Integer = -1
+        Public Property AllowGlyphSkinning As DevExpress.Utils.DefaultBoolean
     End Class
 
     ''' <summary>An item of a combo box with its own value.</summary>

@@ -865,3 +865,21 @@ Namespace DevExpress.Utils
         Inherited
     End Enum
 End Namespace
+
+Namespace DevExpress.Utils.Filtering
+    ''' <summary>The context a form's filtering panels share; the NACH screen makes one and binds no panel to it.</summary>
+    Public Class FilteringUIContext
+        Inherits System.ComponentModel.Component
+        Implements System.ComponentModel.ISupportInitialize
+
+        Public Sub New(container As System.ComponentModel.IContainer)
+            container?.Add(Me)
+        End Sub
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+End Namespace

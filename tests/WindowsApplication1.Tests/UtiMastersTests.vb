@@ -152,4 +152,17 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
+    ''' <summary>NACH registration opens from its menu item (through its role check) and gives the item back on Exit.</summary>
+    <Fact>
+    Public Sub NachRegistrationOpensFromItsMenuItemAndExits()
+        Dim opened = Masters.Opened("MnuNACHRegEntry", "frmNachRegistrationEntry")
+        Try
+            Assert.False(opened.Button.Enabled)
+            Masters.Click(opened.Screen, "Exit")
+            Assert.True(opened.Screen.IsDisposed)
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
 End Class
