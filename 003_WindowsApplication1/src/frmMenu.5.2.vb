@@ -343,4 +343,64 @@ Partial Public Class frmMenu
         Me.mnuutioccupation.Enabled = False
     End Sub
 
+    Private Sub mnuidbisourcebank_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebank.ItemClick
+        MainformDisplay()
+        frmIdbibankmast.MdiParent = Me
+        frmIdbibankmast.Show()
+        Me.mnuidbisourcebank.Enabled = False
+    End Sub
+
+    Private Sub mnuNorbenoProfile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoProfile.ItemClick
+        MainformDisplay()
+        frmidbiprofilemast.MdiParent = Me
+        frmidbiprofilemast.Show()
+        Me.mnuNorbenoProfile.Enabled = False
+    End Sub
+
+    Private Sub mnuidbiagentcategory_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbiagentcategory.ItemClick
+        MainformDisplay()
+        frmidbiagentcatagmast.MdiParent = Me
+        frmidbiagentcatagmast.Show()
+        Me.mnuidbiagentcategory.Enabled = False
+    End Sub
+
+    Private Sub mnuNorbenoCity_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoCity.ItemClick
+        MainformDisplay()
+        frmidbicitymast.MdiParent = Me
+        frmidbicitymast.Show()
+        Me.mnuNorbenoCity.Enabled = False
+    End Sub
+
+    Private Sub mnuNorbenoState_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoState.ItemClick
+        MainformDisplay()
+        frmNORBENOStateMast.MdiParent = Me
+        frmNORBENOStateMast.Show()
+        Me.mnuNorbenoState.Enabled = False
+    End Sub
+
+    Private Sub mnuidbisourcebranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebranch.ItemClick
+        MainformDisplay()
+        frmidbisourcebrmast.MdiParent = Me
+        frmidbisourcebrmast.Show()
+        Me.mnuidbisourcebranch.Enabled = False
+    End Sub
+
+    Private Sub mnuNorbenoDST_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDST.ItemClick
+        MainformDisplay()
+        frmidbidstmast.MdiParent = Me
+        frmidbidstmast.Show()
+        Me.mnuNorbenoDST.Enabled = False
+    End Sub
+
+
+    Private Sub mnucompparameter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucompparameter.ItemClick
+        ' This mirrors mnCompany_ItemClick: the same group of items is disabled, with the
+        ' parameter screen in place of the company screen.
+        Me.mnCompany.Enabled = False
+        Me.mnumandatory.Enabled = False
+        Me.mnuResetDisplay.Enabled = False
+        frmParameter.MdiParent = Me
+        frmParameter.Show()
+        Me.mnucompparameter.Enabled = False
+    End Sub
 End Class

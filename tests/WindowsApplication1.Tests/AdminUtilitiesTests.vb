@@ -20,11 +20,16 @@ Public Class AdminUtilitiesTests
         Return t.GetField(name, Hidden).GetValue(target)
     End Function
 
-    ''' <summary>Logs the user in (HO) through frmLogin's own code and opens a new frmMenu for it.</summary>
-    Private Shared Function LoggedInMenu(user As String, password As String) As WindowsApplication1.frmMenu
+    ''' <summary>Logs the user in (HO, or Branch through the service as frmMenu's relogin sets gLoginType) through
+    ''' frmLogin's own code and opens a new frmMenu for it.</summary>
+    Private Shared Function LoggedInMenu(user As String, password As String, Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            Dim shown = LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, user, password) AndAlso login.AfterConnectValidate())
+            Dim shown = LoginTests.Answering(Sub()
+                                                 ok = login.OnLoginLoad()
+                                                 GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
+                                                 ok = ok AndAlso login.OnConnect(False, user, password) AndAlso login.AfterConnectValidate()
+                                             End Sub)
             Assert.True(ok, String.Join(" | ", shown))
         End Using
         Dim menu As New WindowsApplication1.frmMenu()
@@ -39,11 +44,14 @@ Public Class AdminUtilitiesTests
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   If LoginTests.StoppingThumbnails(f) Then Continue For
                                    ' Mono's message box draws its text, which it holds in msgbox_text.
                                    Dim name = AllControls(f).OfType(Of ComboBox)().FirstOrDefault()
                                    If file IsNot Nothing AndAlso name IsNot Nothing Then
                                        name.Text = file
-                                       AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save").PerformClick()
+                                       ' Clicked after this tick, so that a message the window shows on the way is answered too.
+                                       Dim ok = AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save")
+                                       f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
                                        Continue For
                                    End If
                                    Dim text = f.GetType().GetField("msgbox_text", Hidden)
@@ -248,9 +256,35 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub DomainNameIsAddedFoundAgainAndDeleted()
+    Public Sub CompanyParameterShowsTheParametersOfTheDatabaseAndClosesWhenConfirmed()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
+            Dim screen = Open(Of WindowsApplication1.frmParameter)(menu, "mnucompparameter")
+            Assert.Equal("2026", screen.Controls.Find("ntxtFromYear", True)(0).Text)
+            Assert.Equal("2027", screen.Controls.Find("ntxtToYear", True)(0).Text)
+            Assert.Equal("ftp://127.0.0.1/", screen.Controls.Find("ctxthostname", True)(0).Text)
+            Assert.Equal("2121", screen.Controls.Find("ntxtportnumber", True)(0).Text)
+            Assert.False(CType(Member(menu, "mnucompparameter"), DevExpress.XtraBars.BarItem).Enabled)
+            Assert.Equal({"Are you sure you want to Cancel?"}, AnsweringYes(Sub() CType(screen.Controls.Find("cmdExit", True)(0), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            Assert.True(screen.IsDisposed)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The e-mail domain screen adds, refuses again and deletes a domain, after an HO login and after a Branch
+    ''' login, whose data calls go through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub DomainNameIsAddedFoundAgainAndDeleted(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu As WindowsApplication1.frmMenu = Nothing
+        Try
+            menu = LoggedInMenu("CCMADMIN", "Ccm12345", branch)
             Dim domain = Open(Of WindowsApplication1.FrmDomainName)(menu, "mnuDomainname")
             Dim box = CType(Member(domain, "ctxtDomainname"), Control)
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
@@ -263,10 +297,14 @@ Public Class AdminUtilitiesTests
             box.Text = "h21.example.com"
             Assert.Contains("Records deleted Successfully", AnsweringYes(Sub() Toolbar(domain, "Delete")))
         Finally
-            For Each f In menu.MdiChildren
-                f.Dispose()
-            Next
-            menu.Dispose()
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            If menu IsNot Nothing Then
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End If
+            If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
         End Try
     End Sub
 
@@ -688,6 +726,37 @@ Public Class AdminUtilitiesTests
                 f.Dispose()
             Next
             menu.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DishonorEntryListsTheRefundableChequesExportsTheirBrokerageAndMarksThemReversed()
+        Dim folder = Path.Combine(Path.GetTempPath(), "dishonour-export")
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Directory.CreateDirectory(folder)
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmDishonorEntry)(menu, "mnuDishonorExport")
+            CType(Member(screen, "lefirm"), DevExpress.XtraEditors.LookUpEdit).EditValue = "1"
+            CType(Member(screen, "leOption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Cheque Refundable"
+            Dim refresh = CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton)
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Dim rows = CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows
+            Assert.Equal({"C0001"}, rows.Cast(Of DataRow).Select(Function(r) CStr(r("CLIENT_CODE"))))
+            ' The delivery and the jobbing file keep the names the export gives them, in the folder the dialog opens.
+            CType(Member(screen, "SaveFileDialog1"), SaveFileDialog).InitialDirectory = folder
+            Assert.Equal({"Do You Want To Generate the File", "Cheque Status Updated Successfully"}, AnsweringYes(Sub() CType(Member(screen, "cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick(), folder))
+            Dim day = Now.Date.ToString("dd/MM/yyyy")
+            Assert.Equal({",DB01,BSE,NM," & day & ",0,Y~123456,"}, File.ReadAllLines(Directory.GetFiles(folder, "ChequeRefundable_BrokReduDeli*.Csv").Single()))
+            Assert.Equal({",JB01,NSE,NW," & day & ",0,Y~123456,"}, File.ReadAllLines(Directory.GetFiles(folder, "ChequeRefundable_BrokReduJob*.Csv").Single()))
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Assert.Empty(CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+            Directory.Delete(folder, True)
         End Try
     End Sub
 

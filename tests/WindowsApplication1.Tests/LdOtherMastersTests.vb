@@ -109,7 +109,10 @@ Public Class LdOtherMastersTests
         Dim g = program.GetType("WindowsApplication1.generalmodule")
         Dim err As String = ""
         Dim args As Object() = {sql, g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), err}
-        Dim table As DataTable = program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, args)
+        Dim table As DataTable = Nothing
+        ' A query the database refuses shows the program's error box, which is closed (the table then has no row).
+        Dim shown = Answering(Sub() table = program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, args))
+        Assert.True(table IsNot Nothing AndAlso table.Rows.Count > 0, String.Join(" | ", shown))
         Return table.Rows(0)(0)
     End Function
 
@@ -119,7 +122,7 @@ Public Class LdOtherMastersTests
             f.Dispose()
         Next
         For Each item In {"mnuLdCategoryMaster", "mnuLdChequeBookMaster", "mnuCommoditymaster", "mnuLDcustodianmast", "mnuldPrefixNumbermast",
-                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup", "mnuLdEmployerMaster", "mnuLDISINMaster"}
+                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup", "mnuLdEmployerMaster", "mnuLDISINMaster", "mnuProspectiveClientMast"}
             CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
         Next
     End Sub
@@ -440,6 +443,29 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
+    Public Sub ProspectiveClientMasterAddsAndDeletesAFirmsProspect()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Open(menu, "mnuProspectiveClientMast", shown)
+            Assert.True(screen.GetType().Name = "FrmLDProspectiveClientMaster" AndAlso shown.Count = 0, String.Join(" | ", shown))
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "leFirm").EditValue = "1"
+            Member(screen, "ctxtClientCode").Text = "P001"
+            Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Client Name cannot be left blank"))
+            Member(screen, "ctxtClientName").Text = "RAVI MEHTA"
+            Dim saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from pclimast where assl_firm = '1' and client_code = 'P001' and client_name = 'RAVI MEHTA' and deactive = 0")), String.Join(" | ", saved))
+            Assert.Equal("P001", Member(screen, "ctxtClientCode").Text)
+
+            Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
+            Assert.Equal(0L, CLng(Scalar("select count(*) from pclimast where deactive = 0")))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpeningBalanceListsAFirmsAccountsForAnExchangeAndBranch()
         Dim menu = LoggedInMenu()
         Try
@@ -457,6 +483,65 @@ Public Class LdOtherMastersTests
         Finally
             CloseAll(menu)
         End Try
+    End Sub
+
+    ''' <summary>The opening balance's Save writes the firm's balances (and, when debits and credits agree, its ledger
+    ''' files) and hands their names to Sp_OpeningBalMaster, which keeps the balances.</summary>
+    <Fact>
+    Public Sub OpeningBalanceSavesAFirmsBalances()
+        Dim menu = LoggedInMenu()
+        Try
+            ' The L&D share the screen copies its files to (the login reads it from the environment) is here the
+            ' database's import folder.
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcLDoutput").SetValue(Nothing, "/tmp/ccm/utl_file")
+            Dim screen = Open(menu, "mnuOpeningBalance", Nothing)
+            Member(screen, "ChkcmbFirm").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "NSE"
+            Member(screen, "LeBranch").EditValue = "HO"
+            Answering(Sub() CType(Member(screen, "BtnRefresh1"), DevExpress.XtraEditors.SimpleButton).PerformClick(), "OK")
+            Dim rows = CType(CType(Member(screen, "grConOpeningBalance"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            rows.Rows(0)("OpeningBalance") = 1500D
+            rows.Rows(0)("DrCr") = "Debit "
+            rows.Rows(1)("OpeningBalance") = 1500D
+            rows.Rows(1)("DrCr") = "Credit"
+            Dim saved = Answering(Sub() CType(Member(screen, "BtnSave"), DevExpress.XtraEditors.SimpleButton).PerformClick(), "OK")
+            Assert.True(2L = CLng(Scalar("select count(*) from tblopenbal where cfirmnumber = '1' and cexchcode = 'NSE' and cbranch = 'HO' and nopening = 1500")), String.Join(" | ", saved))
+            Assert.Equal(1L, CLng(Scalar("select count(*) from ldbo.fledger where firmnumber = '1' and exchange = 'NSE' and crdr = 'D' and ndebit = 1500 and narration = 'TO OPENING BALANCE B/F'")))
+            Assert.Contains(saved, Function(m) m.EndsWith("Opening Balance Saved"))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    ''' <summary>The FII/IC XLS field master adds a client's layout of two selections for a firm: its Save sends the
+    ''' layout's file by FTP to the back office's host and hands it to sp_LdFiiCiXls, which keeps its fields.</summary>
+    <Fact>
+    Public Sub FiiIcXlsFieldMasterSavesAClientsLayout()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim menu = LoggedInMenu()
+            Try
+                Dim screen = Open(menu, "mnuLdFiiIcXlsFieldMaster", Nothing)
+                Dim bar As DevExpress.XtraBars.BarManager = Member(Member(screen, "mnuBarAutomate"), "brMainMenu")
+                Toolbar(bar, "Add")
+                Member(screen, "chkCboEditFirmNo").EditValue = "1"
+                Member(screen, "ctxtClientCode").Text = "CL01"
+                Member(screen, "cboEditSegment").Text = "Cash Segment"
+                Dim rows = CType(Member(screen, "beAddRemRow"), DevExpress.XtraEditors.ButtonEdit)
+                For Each selection In {"Trade Date", "Quantity"}
+                    Member(screen, "leSelection").EditValue = selection
+                    Member(screen, "ctxtCaptionHeader").Text = selection.ToUpper()
+                    Answering(Sub() rows.PerformClick(rows.Properties.Buttons(0)), "Yes")
+                Next
+                Dim saved = Toolbar(bar, "Save", "Yes", "OK")
+                Assert.True(2L = CLng(Scalar("select count(*) from tblfiixls where cfirmnumber = '1' and cclientcode = 'CL01' and csegment = 'Cash Segment' and cheadervalue in ('TRADE DATE', 'QUANTITY')")), String.Join(" | ", saved))
+                Assert.Equal("sum(qty)", CStr(Scalar("select cretrivefield from tblfiixls where cfieldname = 'Quantity'")))
+                Assert.Equal(1L, CLng(Scalar("select count(*) from tblfiixlshead where cfirmnumber = '1' and cclientcode = 'CL01'")))
+                Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
+                Assert.True(0L = CLng(Scalar("select count(*) from tblfiixls where cclientcode = 'CL01'")) AndAlso 1L = CLng(Scalar("select count(*) from tblfiixls")), String.Join(" | ", deleted))
+            Finally
+                CloseAll(menu)
+            End Try
+        End Using
     End Sub
 
     <Fact>
@@ -506,29 +591,14 @@ Public Class LdOtherMastersTests
     End Sub
 
     ''' <summary>A Branch login (the service's host started as BranchLoginTests starts it) lists the opening balance's
-    ''' accounts through the service: the screen's query goes to the host, which runs it on the database.</summary>
+    ''' accounts through the service (the screen's query goes to the host, which runs it on the database), and the
+    ''' commodity master saves and deletes an item through the service's procedure call.</summary>
     <Fact>
-    Public Sub BranchLoginListsTheOpeningBalanceAccountsThroughTheService()
-        Dim program = GetType(WindowsApplication1.frmLogin).Assembly
-        Dim lcExe As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
-        Dim loStart As New Diagnostics.ProcessStartInfo("mono", """" & lcExe & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(lcExe)}
-        loStart.EnvironmentVariables("MONO_IOMAP") = "all"
-        Dim loginType = program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
-        Dim lcOut As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput\")
-        IO.Directory.CreateDirectory(lcOut)
-        GetType(WindowsApplication1.Utility).GetField("XMLDirectory").SetValue(Nothing, lcOut)
-        Using loHost = Diagnostics.Process.Start(loStart)
+    Public Sub BranchLoginListsAndSavesThroughTheService()
+        Dim loginType = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
+        Using loHost = BranchLoginTests.StartedHost()
             Dim menu As WindowsApplication1.frmMenu = Nothing
             Try
-                For i = 1 To 60
-                    Try
-                        Using loProbe As New Net.Sockets.TcpClient("127.0.0.1", 8733)
-                            Exit For
-                        End Using
-                    Catch ex As Net.Sockets.SocketException
-                        Threading.Thread.Sleep(500)
-                    End Try
-                Next
                 Using login As New WindowsApplication1.frmLogin()
                     Dim ok As Boolean
                     LoginTests.Answering(Sub()
@@ -547,6 +617,16 @@ Public Class LdOtherMastersTests
                 Dim shown = Answering(Sub() CType(Member(screen, "BtnRefresh1"), DevExpress.XtraEditors.SimpleButton).PerformClick(), "OK")
                 Dim rows = CType(Member(screen, "grConOpeningBalance"), DevExpress.XtraGrid.GridControl).DataSource
                 Assert.True(rows IsNot Nothing AndAlso CType(rows, DataTable).Rows.Cast(Of DataRow)().Any(Function(r) CStr(r("Account Name")) = "TERMINAL ONE"), String.Join(" | ", shown))
+
+                screen = Open(menu, "mnuCommoditymaster", Nothing)
+                Toolbar(screen, "brMainMenu", "Add")
+                Member(screen, "leExchange").EditValue = "MCX"
+                Member(screen, "ctxtCommodityitem").Text = "copper"
+                shown = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+                Assert.True(1L = CLng(Scalar("select count(*) from tblcommodityitem where ccommodityitem = 'COPPER'")), String.Join(" | ", shown))
+                Toolbar(screen, "brMainMenu", "Browse", "COPPER")
+                shown = Toolbar(screen, "brMainMenu", "Delete", "Yes", "OK")
+                Assert.True(0L = CLng(Scalar("select count(*) from tblcommodityitem where ccommodityitem = 'COPPER'")), String.Join(" | ", shown))
             Finally
                 If menu IsNot Nothing Then CloseAll(menu) : menu.Close()
                 loginType.SetValue(Nothing, 0)
