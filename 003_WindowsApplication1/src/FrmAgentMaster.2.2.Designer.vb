@@ -1,4 +1,6 @@
 Partial Class FrmAgentMaster
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private components As System.ComponentModel.IContainer
+
 End Class

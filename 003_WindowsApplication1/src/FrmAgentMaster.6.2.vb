@@ -124,13 +124,13 @@ Partial Public Class FrmAgentMaster
         End Get
     End Property
 
-    Private Delegate Sub frmAddEventHandler()
-    Private Delegate Sub frmBrowseEventHandler()
-    Private Delegate Sub frmDeleteEventHandler()
-    Private Delegate Sub frmEditEventHandler()
-    Private Delegate Sub frmExcelEventHandler()
-    Private Delegate Sub frmExitEventHandler()
-    Private Delegate Sub frmFindEventHandler()
-    Private Delegate Sub frmRefreshEventHandler()
-    Private Delegate Sub frmSaveEventHandler()
+    Public Delegate Sub frmAddEventHandler()
+    Public Delegate Sub frmBrowseEventHandler()
+    Public Delegate Sub frmDeleteEventHandler()
+    Public Delegate Sub frmEditEventHandler()
+    Public Delegate Sub frmExcelEventHandler()
+    Public Delegate Sub frmExitEventHandler()
+    Public Delegate Sub frmFindEventHandler()
+    Public Delegate Sub frmRefreshEventHandler()
+    Public Delegate Sub frmSaveEventHandler()
 End Class

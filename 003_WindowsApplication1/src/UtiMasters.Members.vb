@@ -17,3 +17,6 @@ Partial Public Class LDcommonFunctions
         Next
     End Sub
 End Class
+
+''' <summary>The agent master's field piece declares a notification to clear its user-defined text fields; nothing raises it.</summary>
+Public Delegate Sub ToClearUDTTextEditsEventHandler()

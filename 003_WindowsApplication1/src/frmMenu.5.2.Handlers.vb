@@ -25,13 +25,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoRegion.Enabled = False
     End Sub
 
-    Private Sub mnuagent_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuagent.ItemClick
-        MainformDisplay()
-        FrmAgentMaster.MdiParent = Me
-        FrmAgentMaster.Show()
-        Me.mnuagent.Enabled = False
-    End Sub
-
     Private Sub mnuNorbenoDSA_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDSA.ItemClick
         MainformDisplay()
         frmidbidsamast.MdiParent = Me

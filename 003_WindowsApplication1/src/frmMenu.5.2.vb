@@ -403,4 +403,12 @@ Partial Public Class frmMenu
         frmParameter.Show()
         Me.mnucompparameter.Enabled = False
     End Sub
+
+    Private Sub mnuagent_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuagent.ItemClick
+        MainformDisplay()
+        FrmAgentMaster.MdiParent = Me
+        FrmAgentMaster.Show()
+        Me.mnuagent.Enabled = False
+    End Sub
+
 End Class

@@ -152,10 +152,12 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
-    ''' <summary>NACH registration opens from its menu item (through its role check) and gives the item back on Exit.</summary>
-    <Fact>
-    Public Sub NachRegistrationOpensFromItsMenuItemAndExits()
-        Dim opened = Masters.Opened("MnuNACHRegEntry", "frmNachRegistrationEntry")
+    ''' <summary>NACH registration (through its role check) and the agent master open from their menu items and close on Exit.</summary>
+    <Theory>
+    <InlineData("MnuNACHRegEntry", "frmNachRegistrationEntry")>
+    <InlineData("mnuagent", "FrmAgentMaster")>
+    Public Sub ScreenOpensFromItsMenuItemAndExits(item As String, screenName As String)
+        Dim opened = Masters.Opened(item, screenName)
         Try
             Assert.False(opened.Button.Enabled)
             Masters.Click(opened.Screen, "Exit")
