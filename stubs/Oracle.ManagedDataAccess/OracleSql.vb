@@ -11,13 +11,14 @@ Namespace Oracle.ManagedDataAccess.Client
         Private ReadOnly Masked As New Regex(ChrW(1) & "(\d+)" & ChrW(2))
         Private ReadOnly Bind As New Regex("(?<![:\w]):([A-Za-z_][\w$#]*|\d+)")
         ' The first rewrite sends TRIM(x) as btrim(x), which db/120 also gives for a number or a date, as Oracle trims those;
-        ' the last parts a number from a word written right after it ("= 2and"), as Oracle reads them apart.
+        ' MINUS is PostgreSQL's EXCEPT; the last parts a number from a word written right after it ("= 2and"), as Oracle reads them apart.
         Private ReadOnly Rewrites As (Pattern As Regex, Replacement As String)() = {
             (New Regex("(?<![\w.$#])TRIM\s*\((?!\s*(LEADING|TRAILING|BOTH)\b)", RegexOptions.IgnoreCase), "btrim("),
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.NEXTVAL\b(?:@[A-Za-z_][\w$#]*)?", RegexOptions.IgnoreCase), "nextval('$1')"),
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.CURRVAL\b", RegexOptions.IgnoreCase), "currval('$1')"),
             (New Regex("(?<![\w.])SYSDATE\b(?!\s*\()", RegexOptions.IgnoreCase), "oracle.sysdate()"),
             (New Regex("(?<![\w.])ROWNUM\s*>\s*0\b", RegexOptions.IgnoreCase), "1 = 1"),
+            (New Regex("(?<![\w.$#])MINUS(?![\w$#])", RegexOptions.IgnoreCase), "EXCEPT"),
             (New Regex("(?<=[\w$#""])@[A-Za-z_][\w$#]*"), ""),
             (New Regex("(?<![\w.$#:])(\d+(?:\.\d+)?)(?=(?![eE]\d)[A-Za-z_])"), "$1 ")}
         Private ReadOnly RownumLimit As New Regex("(?<![\w.])ROWNUM\s*(<=|<|=)\s*(\d+)", RegexOptions.IgnoreCase)

@@ -167,4 +167,56 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' F2 on the bank master's name opens the bulk master picker with the bank accounts not yet in the master; the
+    ''' user ticks two and saves them, each with the next code, and closes the picker.
+    ''' </summary>
+    <Fact>
+    Public Sub BulkPickerAddsTheTickedBanks()
+        Dim opened = Masters.Opened("mnuutibank", "frmUtiBankMast")
+        Dim screen = opened.Screen
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        Dim saving = False
+        ' The bank accounts the master doesn't hold yet (other tests may have added some); the user ticks two.
+        Dim free = Masters.Rows("select fibsacct from bankaccts where fibsacct not in (select cbankname from tblutibankmast) order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToList()
+        Dim ticked = free.Take(2).ToList()
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                   If f.GetType().Name = "frmAddBulkMasters" AndAlso Not saving Then
+                                       saving = True
+                                       Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Masters.Member(f, "grvwSelect")
+                                       shown.Add(String.Join(",", Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, "Name"))).OrderBy(Function(n) n)))
+                                       For Each r In Enumerable.Range(0, view.RowCount).Where(Function(x) ticked.Contains(CStr(view.GetRowCellValue(x, "Name"))))
+                                           view.SetRowCellValue(r, "Select", 1D)
+                                       Next
+                                       ' Save shows its message modally: the click runs after this tick, as the user's does.
+                                       Dim save As Button = Masters.Member(f, "btnSave")
+                                       f.BeginInvoke(Sub()
+                                                         save.PerformClick()
+                                                         CType(Masters.Member(f, "btnExit"), Button).PerformClick()
+                                                     End Sub)
+                                   ElseIf f.GetType().Name <> "frmAddBulkMasters" Then
+                                       Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       shown.Add(If(text IsNot Nothing, CStr(text.GetValue(f)), f.Text))
+                                       f.DialogResult = DialogResult.OK
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        Try
+            Masters.Click(screen, "Add")
+            Dim name As Control = Masters.Member(screen, "ctxtBankName")
+            t.Start()
+            screen.GetType().GetMethod("ctxtBankName_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {name, New KeyEventArgs(Keys.F2)})
+            t.Stop()
+            Assert.Equal(2, ticked.Count)
+            Assert.Equal({String.Join(",", free), "Records Inserted Successfully"}, shown)
+            Assert.Equal(ticked, Masters.Rows($"select cbankname from tblutibankmast where cbankname in ('{ticked(0)}', '{ticked(1)}') order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        Finally
+            t.Stop()
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
 End Class
