@@ -120,6 +120,12 @@ Public Class UtiMastersTests
     ''' </summary>
     <Fact>
     Public Sub RmMasterAddsFindsModifiesAndDeletesThroughItsToolbar()
+        ' The branch list offers the branches that have CTCL limits, whose seeded row the branch CTCL limit test deletes:
+        ' the RM's branch has a limit of its own while this test runs, written through the program's LD_Execute.
+        Dim menu = Masters.LoggedInMenu()
+        LoginTests.Answering(Sub() menu.Dispose())
+        Dim execute = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        execute.Invoke(Nothing, {"insert into ldbo.tblbranchclientlimit values ('1', 'RMB', 1, 0, 0, 0, 0)"})
         Dim opened = Masters.Opened("mnuUTIRMMaster", "FrmutiRmmaster")
         Dim screen = opened.Screen
         Try
@@ -128,7 +134,7 @@ Public Class UtiMastersTests
             Masters.Type(screen, "ctxtEmployeeName", "Asha")
             Masters.Type(screen, "ctxtEmployeeType", "RM")
             Masters.Type(screen, "ctxtPANNumber", "ABCDE1234F")
-            CType(Masters.Member(screen, "CbBranchcode"), DevExpress.XtraEditors.BaseEdit).EditValue = "HO"
+            CType(Masters.Member(screen, "CbBranchcode"), DevExpress.XtraEditors.BaseEdit).EditValue = "RMB"
             CType(Masters.Member(screen, "CbZone"), DevExpress.XtraEditors.BaseEdit).EditValue = "WEST"
             Masters.Type(screen, "ctxtDepartment", "Sales")
             CType(Masters.Member(screen, "dtxtJoiningDate"), DevExpress.XtraEditors.BaseEdit).EditValue = New Date(2024, 4, 1)
@@ -149,6 +155,7 @@ Public Class UtiMastersTests
             Assert.Equal(0, Masters.Rows("select 1 from tblrmutimaster where crmcode = '1'").Rows.Count)
         Finally
             Masters.Leave(opened)
+            execute.Invoke(Nothing, {"delete from ldbo.tblbranchclientlimit where cbranchcode = 'RMB'"})
         End Try
     End Sub
 
