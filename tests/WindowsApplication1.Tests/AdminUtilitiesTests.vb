@@ -43,7 +43,7 @@ Public Class AdminUtilitiesTests
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
-                               Dim open = Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList().Where(Function(x) Not LoginTests.StoppingThumbnails(x)).ToList()
+                               Dim open = Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not LoginTests.StoppingThumbnails(x)).ToList()
                                ' A file dialog that answers its Save with a message (its folder is missing) is cancelled.
                                Dim stuck = file IsNot Nothing AndAlso open.Count > 1 AndAlso open.Any(Function(x) AllControls(x).OfType(Of ComboBox)().Any())
                                For Each f In open
