@@ -59,13 +59,6 @@ Partial Public Class frmMenu
         mnuInOutMaster.Enabled = False
     End Sub
 
-    Private Sub mnulddefaultfamilysetting_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddefaultfamilysetting.ItemClick
-        MainformDisplay()
-        frmLdFamilysetting.MdiParent = Me
-        frmLdFamilysetting.Show()
-        mnulddefaultfamilysetting.Enabled = False
-    End Sub
-
     Private Sub mnuldBankModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBankModification.ItemClick
         MainformDisplay()
         frmBankDetailMaster.MdiParent = Me

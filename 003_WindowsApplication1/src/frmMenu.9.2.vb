@@ -395,4 +395,11 @@ Partial Public Class frmMenu
         mnuldzonal.Enabled = False
     End Sub
 
+    Private Sub mnulddefaultfamilysetting_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulddefaultfamilysetting.ItemClick
+        MainformDisplay()
+        frmLdFamilysetting.MdiParent = Me
+        frmLdFamilysetting.Show()
+        mnulddefaultfamilysetting.Enabled = False
+    End Sub
+
 End Class

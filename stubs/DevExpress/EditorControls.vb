@@ -279,6 +279,11 @@ Namespace DevExpress.XtraEditors.Controls
                 Return Me.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
             End Get
         End Property
+        ''' <summary>Adds a column and gives its index.</summary>
+        Public Shadows Function Add(column As LookUpColumnInfo) As Integer
+            MyBase.Add(column)
+            Return Count - 1
+        End Function
     End Class
 
     ''' <summary>The items of a ComboBoxEdit.</summary>

@@ -1083,9 +1083,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return GetDataSourceRowIndex(FocusedRowHandle)
         End Function
 
-        Public Sub Focus()
-            Dgv?.Focus()
-        End Sub
+        Public Function Focus() As Boolean
+            Return If(Dgv?.Focus(), False)
+        End Function
 
         Public Function ValidateEditor() As Boolean
             Return PostEditor()

@@ -45,6 +45,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuDerivativesMVMMargin", "FrmBravaNixsMVMMarginMaster")>
     <InlineData("mnulddealer", "frmLDDealermaster")>
     <InlineData("mnuldzonal", "frmLDZonalmaster")>
+    <InlineData("mnulddefaultfamilysetting", "frmLdFamilysetting")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
