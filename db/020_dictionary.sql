@@ -44,3 +44,4 @@ AS $$ SELECT oracle.to_date(pg_catalog.to_char($1, $2), $2) $$;
 CREATE VIEW public.user_db_links AS
 SELECT db_link::varchar, username::varchar, '127.0.0.1'::varchar AS host, DATE '2020-04-01' AS created
 FROM (VALUES ('CMLDLINK', 'LDBO'), ('CMCDSLLINK', 'DPCDSL'), ('CMNSDLLINK', 'DPNSDL'), ('CMMDMLINK', 'LDMDM')) AS l (db_link, username);
+GRANT SELECT ON public.user_db_links TO PUBLIC;

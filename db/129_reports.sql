@@ -127,7 +127,7 @@ ALTER TABLE zensatro.tblstcildclturnover ADD COLUMN IF NOT EXISTS cturnoverbrokc
 CREATE TABLE IF NOT EXISTS ldbo.cldeliv (LIKE ldbo.clbadla);
 CREATE TABLE IF NOT EXISTS ldbo.clientextracharge (LIKE ldbo.clbadla);
 CREATE TABLE IF NOT EXISTS ldbo.cljobb (LIKE ldbo.clbadla);
-CREATE TABLE IF NOT EXISTS zensatro.clientturn (LIKE ldbo.clbadla);
+ALTER TABLE ldbo.clientturn ADD COLUMN IF NOT EXISTS broktransactionno numeric;
 
 -- PCR Reports (frmPCRReports from mnuPCRReports): the client update requests (PCR) with their request type and the
 -- audit of each status change (A punched, S scan verified, D dispatched, U received, V verified, R rejected,
