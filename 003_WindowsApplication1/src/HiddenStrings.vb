@@ -163,3 +163,12 @@ Namespace Global
         End Function
     End Class
 End Namespace
+
+Namespace Global
+    ''' <summary>The reference master's reader: caption n is the string at offset n of the hidden table.</summary>
+    Public NotInheritable Class CCMMsg
+        Public Shared Function FormCaption(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
+End Namespace

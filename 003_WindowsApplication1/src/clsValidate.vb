@@ -1097,7 +1097,7 @@ Public Class clsValidate
     ''' False, it is a list of blocked characters. The result is returned as Object because no
     ''' return type is declared.
     ''' </summary>
-    Public Function ValidateSpecialChars(ByRef e As System.Windows.Forms.KeyPressEventArgs, ByVal SpecialChars As String, Optional ByVal SelfHandle As Boolean = False, Optional ByVal TreatCharAsValid As Boolean = True)
+    Public Function ValidateSpecialChars(ByRef e As System.Windows.Forms.KeyPressEventArgs, Optional ByVal SpecialChars As String = "~`!@#$%^&*()+=[]{}|\;:'"",<>/?", Optional ByVal SelfHandle As Boolean = False, Optional ByVal TreatCharAsValid As Boolean = True)
         If TreatCharAsValid Then
             If SpecialChars.Contains(e.KeyChar) Then
                 Return True

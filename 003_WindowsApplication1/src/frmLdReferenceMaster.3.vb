@@ -34,7 +34,7 @@ Partial Public Class frmLdReferenceMaster : Inherits FrmLdBase : Implements IZen
     ''' given, picks which returned row to show and which firm row to refocus. Lnstr must be a valid
     ''' index into moDataTable.
     ''' </summary>
-    Public Sub DisplayRecord(Optional ByVal Lnstr As Integer = 0, Optional pFirmNo As String = Nothing) Implements IZensatroOperation.DisplayRecord
+    Public Sub DisplayRecord(Optional ByVal Lnstr As Integer = 0, Optional pFirmNo As String = Nothing)
 
         ' With nothing loaded there is no reference code to look up, so the form is left
         ' untouched.

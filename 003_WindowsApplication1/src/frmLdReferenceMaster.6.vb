@@ -11,7 +11,7 @@ Imports WindowsApplication1.LDDBCommon
 Imports TORVEDOR
 Partial Public Class frmLdReferenceMaster
     Inherits FrmLdBase
-    Implements TORVEDOR.Login.IZensatroOperation, TORVEDOR.Login.IOperationRole
+    Implements IZensatroOperation, IOperationRole
 
 #Region " Functions / Sub-routines "
     Private Function ValidateControls() As Boolean

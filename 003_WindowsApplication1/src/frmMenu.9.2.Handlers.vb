@@ -43,14 +43,6 @@ Partial Public Class frmMenu
         mnuFormtrackerforreceipt.Enabled = False
     End Sub
 
-    Private Sub mnuldrefmast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldrefmast.ItemClick
-
-        MainformDisplay()
-        frmLdReferenceMaster.MdiParent = Me
-        frmLdReferenceMaster.Show()
-        mnuldrefmast.Enabled = False
-    End Sub
-
     Private Sub mnuInOutMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInOutMaster.ItemClick
 
         MainformDisplay()

@@ -402,4 +402,12 @@ Partial Public Class frmMenu
         mnulddefaultfamilysetting.Enabled = False
     End Sub
 
+    Private Sub mnuldrefmast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldrefmast.ItemClick
+
+        MainformDisplay()
+        frmLdReferenceMaster.MdiParent = Me
+        frmLdReferenceMaster.Show()
+        mnuldrefmast.Enabled = False
+    End Sub
+
 End Class

@@ -46,6 +46,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnulddealer", "frmLDDealermaster")>
     <InlineData("mnuldzonal", "frmLDZonalmaster")>
     <InlineData("mnulddefaultfamilysetting", "frmLdFamilysetting")>
+    <InlineData("mnuldrefmast", "frmLdReferenceMaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
