@@ -288,4 +288,40 @@ Public Class LdGeneralMastersTests
             item.Enabled = True
         End Try
     End Sub
+
+    <Fact>
+    Public Sub FamilySettingStartsAnEntryAndChecksItsFirmBranchAndFamily()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnulddefaultfamilysetting", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLdFamilysetting")
+            Dim bar As DevExpress.XtraBars.BarManager = Field(screen, "brMainMenu")
+            Dim press = Function(name As String, reply As String) Replying(reply, Sub()
+                                                                                    bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = name).PerformClick()
+                                                                                    Application.DoEvents()
+                                                                                End Sub)
+            ' Save starts a new entry (after its question); Confirm checks the firm, branch and family in turn.
+            Assert.Contains(press("sf_btnSave", "Yes"), Function(m) m.Contains("Do you want to continue?"))
+            Assert.Contains(press("sf_btnConfirm", "OK"), Function(m) m.Contains("Please Select the Firm Name"))
+            Field(screen, "leldfirmname").EditValue = "1"
+            Assert.Contains(press("sf_btnConfirm", "OK"), Function(m) m.Contains("Please Select the Branch.."))
+            Field(screen, "ctxtbranchcode").Text = "HO"
+            Assert.Contains(press("sf_btnConfirm", "OK"), Function(m) m.Contains("Please Select the Family Code"))
+            ' The rest of the save reads the family's grids, which its hidden-string queries fill (README).
+            ' Close asks first, closes the screen and gives the menu item back.
+            item.Enabled = False
+            Assert.Contains(press("sf_btnclose", "Yes"), Function(m) m.Contains("Do you want to close this screen?"))
+            Assert.True(screen.IsDisposed)
+            Assert.True(item.Enabled)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
 End Class
