@@ -324,4 +324,27 @@ Public Class LdGeneralMastersTests
             item.Enabled = True
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ReferenceMasterExitsAndGivesItsMenuItemBack()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldrefmast", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLdReferenceMaster")
+            Assert.False(item.Enabled)
+            ' Its records, which Add and the navigator need, come from the hidden string table (README); Exit asks first.
+            Assert.Contains(Click(screen, "Exit", "Yes"), Function(m) m.Contains("Do You Want To Exit ?"))
+            Assert.True(screen.IsDisposed)
+            Assert.True(item.Enabled)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
 End Class
