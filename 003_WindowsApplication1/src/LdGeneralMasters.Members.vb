@@ -1620,3 +1620,14 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
         OnClose()
     End Sub
 End Class
+
+' The setup accounts toolbar's events (raised by its item click, .5.2), which carry no arguments.
+Partial Public Class frmSetupAccounts
+    Private Delegate Sub frmSaveEventHandler()
+    Private Delegate Sub frmAddEventHandler()
+    Private Delegate Sub frmEditEventHandler()
+    Private Delegate Sub frmDeleteEventHandler()
+    Private Delegate Sub frmExitEventHandler()
+    Private Delegate Sub frmSearchEventHandler()
+    Private Delegate Sub frmBrowseEventHandler()
+End Class

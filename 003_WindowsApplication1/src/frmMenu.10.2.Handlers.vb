@@ -55,13 +55,6 @@ Partial Public Class frmMenu
         mnuAddressMast.Enabled = False
     End Sub
 
-    Private Sub mnuSetupAccounts_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSetupAccounts.ItemClick
-        MainformDisplay()
-        frmSetupAccounts.MdiParent = Me
-        frmSetupAccounts.Show()
-        mnuSetupAccounts.Enabled = False
-    End Sub
-
     Private Sub mnuRptRENRIZALet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptRENRIZALet.ItemClick
         frmComRptLet.MdiParent = Me
         frmComRptLet.pnMenuIndex = 17

@@ -144,4 +144,11 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuSetupAccounts_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSetupAccounts.ItemClick
+        MainformDisplay()
+        frmSetupAccounts.MdiParent = Me
+        frmSetupAccounts.Show()
+        mnuSetupAccounts.Enabled = False
+    End Sub
+
 End Class

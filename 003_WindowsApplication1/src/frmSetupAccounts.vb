@@ -6,7 +6,6 @@ Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views
 Imports TORVEDOR
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmSetupAccounts
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails

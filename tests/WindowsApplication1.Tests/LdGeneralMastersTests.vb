@@ -47,6 +47,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuldzonal", "frmLDZonalmaster")>
     <InlineData("mnulddefaultfamilysetting", "frmLdFamilysetting")>
     <InlineData("mnuldrefmast", "frmLdReferenceMaster")>
+    <InlineData("mnuSetupAccounts", "frmSetupAccounts")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
