@@ -348,4 +348,31 @@ Public Class LdGeneralMastersTests
             item.Enabled = True
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SetupAccountsAddAsksForTheFirmBeforeItsSave()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuSetupAccounts", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmSetupAccounts")
+            Dim bar As DevExpress.XtraBars.BarManager = Field(screen, "BrMainMenu")
+            Dim press = Function(name As String, reply As String) Replying(reply, Sub()
+                                                                                    bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = name).PerformClick()
+                                                                                    Application.DoEvents()
+                                                                                End Sub)
+            ' Add (through its role check) opens a new account for the firms to be chosen; Save wants the firm first.
+            press("Add", "OK")
+            Assert.True(CType(Field(screen, "ccboFirmnumber"), Control).Visible)
+            Assert.Contains(press("Save", "OK"), Function(m) m.Contains("Firm number not be left blank"))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
 End Class
