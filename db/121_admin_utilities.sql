@@ -25,7 +25,8 @@ INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, 
 (5, 'DISPLAYSETTING', 'Display Settings', 101, 'ADD'),
 (6, 'SETRESETMENU', 'Set Menu Level', 443, 'ADD'),
 (7, 'USERWISEROLESAVE', 'User Wise Role Save', 441, 'ADD'),
-(8, 'FTPTRANSFER', 'FTP Transfer (Check Updates download)', 471, 'ADD');
+(8, 'FTPTRANSFER', 'FTP Transfer (Check Updates download)', 471, 'ADD'),
+(9, 'COMPPARAMETEREDIT', 'Company Parameter Edit', 439, 'EDIT');
 
 DO $$
 DECLARE r record;
@@ -505,4 +506,75 @@ BEGIN
   UPDATE zensatro.tblutispecificbank SET creversalbrokflag = 'Y'
   WHERE cchequestatus = icoption AND creversalbrokflag = 'N';
   oresult := '99Cheque Status Updated Successfully';
+END $$;
+
+-- Company Parameter's Edit fills its firm and branch grids from ldfirm and cl_branch (row id, code, name): the L&D
+-- firms and the branches.
+CREATE VIEW zensatro.ldfirm AS
+  SELECT row_number() OVER (ORDER BY cuserfirmcode) AS rowid, cuserfirmcode AS ldcode, cfirmname AS ldname FROM zensatro.tblfirmcreation;
+CREATE VIEW zensatro.cl_branch AS
+  SELECT row_number() OVER (ORDER BY branchcode) AS rowid, branchcode, branchname AS name FROM zensatro.branch;
+
+-- The server command of Company Parameter's Save (clsServerComm.SendCommand): its items joined by the header.
+-- Command 35 saves the company parameters: each item, by its place, into the column the screen's load reads it from
+-- (flags sent as 1/0 are kept as Y/N, the years "2026 to 2027" as 2026-2027); the files' names, the KRA document
+-- values and the unused places are not columns. The reply: 2B and the text shown, or 2A and the fault.
+CREATE PROCEDURE zensatro.sp_servercommand(OUT oresult varchar, icheader varchar, icitems varchar, icuser varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE a text[] := string_to_array(icitems, icheader); c text[]; v text; lcset text := '';
+BEGIN
+  IF a[1] IS DISTINCT FROM '35' THEN oresult := '2AUnknown command ' || coalesce(a[1], ''); RETURN; END IF;
+  FOREACH c SLICE 1 IN ARRAY ARRAY[
+    ['3','cautogenerateldcode','F'], ['4','cgetldclientcode','F'], ['5','cthirdpartyldsoftware','F'],
+    ['6','cthirdpartydpcdslsoftware','F'], ['7','cdirectcdsl','F'], ['8','cbackofficecdsl','F'],
+    ['9','cthirdpartydpnsdlsoftware','F'], ['10','cdirectnsdl','F'], ['11','cbackofficensdl','F'],
+    ['12','cfrankingbeforeverify','F'], ['13','ccompanyspecific','F'], ['14','dummyvalue','T'],
+    ['15','cdslbsebenid','T'], ['16','cdslnsedpid','T'], ['17','cdslnsebenid','T'], ['18','cdslnsdlbsedpid','T'],
+    ['19','cdslnsdlbsebenid','T'], ['20','cdslnsdlnsedpid','T'], ['21','cdslnsdlnsebenid','T'],
+    ['22','ncdexpartycode','T'], ['23','cdslnsefdpid','T'], ['24','cdslnsefbenid','T'],
+    ['25','cdslnsdlnsefdpid','T'], ['26','cdslnsdlnsefbenid','T'], ['27','callbenid','F'],
+    ['28','partnershipetc','F'], ['29','cpancheckinginallldfirm','F'], ['30','cdefaultfirm','T'],
+    ['31','cassigndummyfordpdetails','F'], ['32','cfinancialyear','T'], ['33','cmultifirm','F'],
+    ['34','margincbtc','F'], ['35','marginalacprefixsuffix','T'], ['36','ignoredupdationformf','F'],
+    ['37','cacforjvimport','T'], ['38','nidletimeforreconnect','T'], ['41','cpancheckinginldforucc','F'],
+    ['42','cautoupdatepath','T'], ['43','ccliententrythruinward','F'], ['44','chostname','T'],
+    ['45','cloginuser','T'], ['46','cloginpassword','T'], ['47','nportnumber','T'], ['48','cdslposcode','T'],
+    ['49','cnsdlposcode','T'], ['50','pdfpassword','T'], ['51','nexclddigit','T'], ['52','ckraposcode','T'],
+    ['53','cjvdetails','F'], ['54','cconfirmmobile','F'], ['55','cmobilemandatory','F'],
+    ['56','cemailmandatory','F'], ['58','detailspanchecking','T'], ['59','cbrokslabcheckermaker','F'],
+    ['62','creflectcommonbrcode','F'], ['63','creflectbranchfamilyinmf','F'], ['64','csecuritydisclaimer','T'],
+    ['65','egroupsecuritymandatory','F'], ['66','passwordpasswmandatory','F'],
+    ['67','passwordatleastoneupper','F'], ['68','passwordspecialchar','F'], ['69','dot_ex_comp_code','T'],
+    ['70','trans_after_kra','F'], ['71','chkldapauth','F'], ['72','ctxtldappath','T'], ['73','ctxtldapdomain','T'],
+    ['74','relig_hostname','T'], ['75','relig_userid','T'], ['76','relig_password','T'], ['77','server_port','T'],
+    ['78','validate_email_mobile','F'], ['79','branch_name','T'], ['80','cybererror','F'], ['81','kraanon','F'],
+    ['82','enablefatca','F'], ['83','encrypt_cdslfile','F'], ['84','dummy_dp_mandatory','F'],
+    ['85','kra_doc_export','F'], ['87','use_kra_doc_server','F'], ['88','doc_server_name','T'],
+    ['89','doc_server_ftpid','T'], ['90','doc_server_ftppwd','T'], ['91','doc_server_port','T'],
+    ['92','verification_flag_module','F'], ['93','deafult_verify_userid','T'], ['94','enable_statc_bo_exp_id','F'],
+    ['95','statc_bo_exp_id','T'], ['96','enable_central_kyc','F'], ['97','fi_code','T'], ['98','region_code','T'],
+    ['99','branch_code','T'], ['100','ipv_org_code','T'], ['101','ckyc_upload_empcode','T'],
+    ['102','enable_app_version_check','F'], ['103','branch_doc_main_host','T'], ['104','branch_doc_ftp_name','T'],
+    ['105','branch_doc_ftp_pwd','T'], ['106','branch_main_port_number','T'], ['107','ckyc_allow_exp_sign','F'],
+    ['108','sub_brok_setting','T'], ['109','enable_ckycr_uid_mandatory','F'], ['110','use_ftp_passive','F'],
+    ['111','keep_alive','F'], ['112','enable_mail_merge_digital','F'], ['113','enable_dp_check_status','F'],
+    ['114','dp_status_api_url','T'], ['115','dp_status_api_ipaddress_userid','T'], ['116','dp_status_api_pwd','T'],
+    ['117','ucc_check','F'], ['118','email_domain_check','F'], ['119','service_url','T'], ['120','auto_email','F'],
+    ['121','auto_sms','F'], ['122','email_verify','F'], ['123','mobile_verify','F'], ['124','sms_key','T'],
+    ['125','brok_cancell_days','T'], ['126','email_verify_days','T'], ['127','urn_number','T'],
+    ['128','fatca_itdrein','T'], ['129','sponsor_bank_code','T'], ['130','pan_verify_url','T'],
+    ['131','cer_serial_number','T'], ['132','user_id','T'], ['133','password','T'],
+    ['134','enable_nsdl_pan_verify','F'], ['135','pan_api_version','T'], ['136','enable_nsdl_pan_module','T'],
+    ['137','panstatusrestrict','T'], ['138','enable_auto_scheduler','F'], ['139','screen_tab_design','F'],
+    ['140','bankpennydrop','F'], ['141','welcome_screen','F']] LOOP
+    v := a[c[1]::int];
+    IF c[3] = 'F' THEN v := CASE v WHEN '1' THEN 'Y' ELSE 'N' END; END IF;
+    IF c[2] = 'cfinancialyear' THEN v := replace(v, ' to ', '-'); END IF;
+    -- a number's column takes no empty text
+    IF v = '' AND (SELECT data_type FROM information_schema.columns WHERE table_schema = 'zensatro'
+                   AND table_name = 'tblparameter' AND column_name = c[2]) = 'numeric' THEN v := NULL; END IF;
+    lcset := lcset || format(', %I = %L', c[2], v);
+  END LOOP;
+  EXECUTE 'UPDATE zensatro.tblparameter SET ' || substr(lcset, 3);
+  oresult := '2BParameter details saved successfully';
 END $$;

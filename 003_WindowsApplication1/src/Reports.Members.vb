@@ -326,6 +326,14 @@ Public Module ReportMembers
 
     Public NotInheritable Class clsSecurity
         Public Const AppZonal As String = "ZONAL"
+        ' The menu whose items the actions are recorded against (the Company Parameter's save): frmMenu.
+        Public NotInheritable Class Menus
+            Public Shared ReadOnly Property mn As frmMenu
+                Get
+                    Return frmMain
+                End Get
+            End Property
+        End Class
     End Class
 
     Public NotInheritable Class clsFunction

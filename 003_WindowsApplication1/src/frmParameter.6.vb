@@ -142,9 +142,9 @@ Partial Public Class frmParameter
                 ' last two characters of Rnd() * 10, for example 3.7055475 gives 75. A short
                 ' value such as 5 keeps only that one character. Both files use separate Rnd
                 ' calls, so two saves in the same minute usually get different names.
-                Dim strFileNamek As String = "CCM_KRAIMG" & Format(Now, "ddMMyyyyHHmm") & Right((Rnd() * 10), 2) & ".txt"
+                Dim strFileNamek As String = "CCM_KRAIMG" & Format(Now, "ddMMyyyyHHmm") & Strings.Right((Rnd() * 10), 2) & ".txt"
                 Dim strIMGFile1 As String = "\" & strFileNamek
-                Dim strFileName As String = "CCM_Dtls" & Format(Now, "ddMMyyyyHHmm") & Right((Rnd() * 10), 2) & ".txt"
+                Dim strFileName As String = "CCM_Dtls" & Format(Now, "ddMMyyyyHHmm") & Strings.Right((Rnd() * 10), 2) & ".txt"
                 Dim strFileToImport As String = "\" & strFileName
                 Dim sw As System.IO.StreamWriter
                 Dim Msg As String

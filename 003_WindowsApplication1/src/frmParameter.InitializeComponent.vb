@@ -6,8 +6,9 @@ Partial Class frmParameter
 
     Public Sub New()
         InitializeComponent()
-        ' The common functions the Load calls (LDcom), which no piece makes.
+        ' The common functions the Load and Edit call (LDcom, objcommon), which no piece makes.
         LDcom = New LDcommonFunctions()
+        objcommon = LDcom
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()>

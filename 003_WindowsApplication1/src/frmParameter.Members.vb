@@ -47,13 +47,11 @@ Friend NotInheritable Class IntegrationSetting
 End Class
 
 ''' <summary>
-''' The requests of a parameter group by index. Index 1 is the company's parameter row; the group's other requests
-''' (the company's branches, firms, JV account, document folders) name tables that no file holds, so they have none.
+''' The requests of a parameter group by index, under the other program's name: TORVEDOR's clsUtility.getParameter.
 ''' </summary>
 Friend NotInheritable Class CCMWCFService
     Public Shared Function getParameter(ByVal pcGroup As String, ByVal pnIndex As Integer, ByVal pcValue1 As String, ByVal pcValue2 As String, ByVal pcFormName As String) As String
-        If pcGroup = gConstParameter AndAlso pnIndex = 1 Then Return "SELECT * FROM tblparameter"
-        Return ""
+        Return TORVEDOR.clsUtility.getParameter(pcGroup, pnIndex, pcValue1, pcValue2, pcFormName)
     End Function
 End Class
 
@@ -110,6 +108,137 @@ Friend Module ParameterGlobals
         Return ldt
     End Function
 
+    ''' <summary>Runs a request of a look-up; a group that gives no request ("") has no rows.</summary>
+    Public Function getDataOrView_DataBase(ByVal pcSql As String, ByVal pcProvider As String, ByVal pcKind As String, ByVal pcConnection As String, ByRef pcFieldName As String, ByVal pcType As String) As DataTable
+        If pcSql = "" Then Return New DataTable
+        Return LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), pcFieldName)
+    End Function
+
+    Public Function FillDataSet(ByVal pcSql As String, ByVal pcUser As String, ByVal pcYear As String, ByVal pcBranch As String, ByRef pcDataSetName As String, ByVal poConnection As Object) As DataTable
+        Return getDataOrView_DataBase(pcSql, c_Ole_DB, c_DataView, gcDataString(0), pcDataSetName, c_String)
+    End Function
+
+    ' The look-ups' request kinds, and the sub-broker look-up's company, year and branches (this program keeps one).
+    Public Const c_Ole_DB As String = "OLEDB"
+    Public Const c_DataView As String = "DATAVIEW"
+    Public Const c_String As String = "STRING"
+    Public Const c_KeyAudit_Parameter_PDFEncrypt As String = "PDFENCRYPT"
+    Public gFinYear As String = ""
+    Public gBranchCodes As String() = {""}
+    Public ReadOnly Property gConnectionString As String()
+        Get
+            Return gcDataString
+        End Get
+    End Property
+    Public ReadOnly Property gCompCode As String
+        Get
+            Return gcIniCompanyCode
+        End Get
+    End Property
+
+    ' The screen's messages, its Edit mode's flag and the key check of the CDSL POS code.
+    Public Const c_MSG_CAPTION As String = "ZENSATRO "
+    Public Const c_saveAlert As String = "Do you want to save Parameter details ?"
+    Public Const c_Must_be_Check As String = "Multiple firm must be checked to ignore DP updation for MF."
+    Public Const c_YesFlag As String = "Y"
+    Public Const vbPictureBoxNumeric As String = "NUMERIC"
+
+    ' The user's right to edit the company parameters: the role COMPPARAMETEREDIT (db/121), or DBA/ADMIN.
+    Public Const FG_MENUID As String = "COMPPARAMETER"
+    Public Const FG_Permission As String = "EDIT"
+    Public Function checkSecurity(ByVal pcMenuId As String, ByVal pcPermission As String) As Boolean
+        Return Checkrole(pcMenuId & pcPermission)
+    End Function
+
+    ''' <summary>The folder the save writes its two files to, before they go to the database's import folder.</summary>
+    Public ReadOnly Property ApplicationPath As String
+        Get
+            Return gcLocalOutPutFolder
+        End Get
+    End Property
+
+    ''' <summary>Sends a file the save wrote to the database's import folder (the FTP host of the parameters).</summary>
+    Public Function CheckFile(ByVal pcPath As String, ByVal pcFileName As String) As Boolean
+        Return Ftptransfer(pcPath, pcFileName)
+    End Function
+
+    ' The FTP hosts that the save gives the program at once, under the other program's names.
+    Public Property strFTPHostName As String
+        Get
+            Return gcHostname
+        End Get
+        Set(ByVal value As String)
+            gcHostname = value
+        End Set
+    End Property
+    Public Property strFTPUserID As String
+        Get
+            Return gcFTPUserID
+        End Get
+        Set(ByVal value As String)
+            gcFTPUserID = value
+        End Set
+    End Property
+    Public Property strFTPUserPassword As String
+        Get
+            Return gcFTPUserpassword
+        End Get
+        Set(ByVal value As String)
+            gcFTPUserpassword = value
+        End Set
+    End Property
+    Public Property strDocFTPHostName As String
+        Get
+            Return gcDocHostname
+        End Get
+        Set(ByVal value As String)
+            gcDocHostname = value
+        End Set
+    End Property
+    Public Property strDocFTPUserID As String
+        Get
+            Return gcDocFTPUserID
+        End Get
+        Set(ByVal value As String)
+            gcDocFTPUserID = value
+        End Set
+    End Property
+    Public Property strDocFTPUserPassword As String
+        Get
+            Return gcDocFTPUserpassword
+        End Get
+        Set(ByVal value As String)
+            gcDocFTPUserpassword = value
+        End Set
+    End Property
+
+    ' The server that takes the save's command: this program's database, as the login reached it, for its user.
+    Public ReadOnly Property strServerIP As String
+        Get
+            Return gcDataString(0)
+        End Get
+    End Property
+    Public Const strServerPort As String = ""
+    Public ReadOnly Property strUserInfo As String()
+        Get
+            Return New String() {gcUserId}
+        End Get
+    End Property
+    ' The other program's settings; its credit pool (16) is not one of this program's.
+    Public arrParameters(16) As String
+
+    Public Sub checkException(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Public Sub CatchHandler(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Public Sub ErrorLog(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
     Public Sub ShowException(ByVal ex As Exception, ByVal frm As Object)
         CatchOperations(ex, frm)
     End Sub
@@ -119,8 +248,67 @@ Friend Module ParameterGlobals
     End Sub
 End Module
 
+''' <summary>
+''' The other program's server command, sent to this program's database: the command's items, joined by its header,
+''' go to the procedure sp_servercommand (db/121), which does the command the first item names (35: save the company
+''' parameters) and replies (one reply) with a two-character status ("2B" done) and the text to show.
+''' </summary>
+Friend NotInheritable Class clsServerComm
+    Public Shared Function SendCommand(ByVal pcHeader As String, ByVal paItems As ArrayList, ByVal pcServer As String, ByVal pcPort As String, ByVal pcUser As String, ByVal pnReplies As Integer) As String
+        Dim laParams As New ArrayList From {"oresult¥O¥C¥", "icheader¥I¥C¥" & pcHeader, "icitems¥I¥C¥" & String.Join(pcHeader, paItems.ToArray()), "icuser¥I¥C¥" & pcUser}
+        ' Called as a print (0): the reply is kept whatever its status, and the work is committed.
+        Return LD_ExecProcedure("zensatro.sp_servercommand", laParams, gcUserId, gcUserPass, pcServer, 0)
+    End Function
+End Class
+
 Partial Public Class frmParameter
     Private Event SaveForm()
+    ''' <summary>The KRA image rows that the save writes to its KRA image file: nothing fills them.</summary>
+    Dim dtbData As New DataTable
+    Dim strParameterValue As String = ""
+    Dim nKraPosCode As Integer
+
+    ''' <summary>The save's name for the Edit mode that Edit sets in gEditFlag: "Edit" while it is c_YesFlag.</summary>
+    Private Property strAction As String
+        Get
+            Return If(gEditFlag = c_YesFlag, "Edit", gEditFlag)
+        End Get
+        Set(ByVal value As String)
+            gEditFlag = If(value = "Edit", c_YesFlag, value)
+        End Set
+    End Property
+
+    ''' <summary>Shows the saved parameters again.</summary>
+    Private Sub LoadCtrl()
+        GetCompanyDetails()
+    End Sub
+
+    ''' <summary>Fills the grid of the list the request reads: the L&amp;D firms (ldfirm) or the branches (cl_branch).</summary>
+    Private Sub LDfillGrid(ByVal pcSql As String)
+        Dim lcError As String = ""
+        Dim ldt As DataTable = LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), lcError)
+        If pcSql.Contains(" ldfirm") Then grConldfirm.DataSource = ldt Else grConLDBranches.DataSource = ldt
+    End Sub
+
+    ''' <summary>The firm grid's firm look-up: the L&amp;D firms.</summary>
+    Private Sub fillLdfirmDataCombo()
+        Dim lcError As String = ""
+        Replefirm.DataSource = LD_DataTable("Select ldcode,ldname from ldfirm", gcUserId, gcUserPass, gcDataString(0), lcError)
+        Replefirm.ValueMember = "ldcode"
+        Replefirm.DisplayMember = "ldname"
+    End Sub
+
+    ''' <summary>The JV import account look-up: the firms' overheads, the group's request 4 (none is given).</summary>
+    Private Sub FilloverHeadsForAllFirm()
+        Dim lcError As String = ""
+        Dim ldt As DataTable = LoadCheckTree(CCMWCFService.getParameter(gConstParameter, 4, ctxtDefaultFirm.Text, "", sFormName), gstrDataSetName, gstrTableName, gstrColumnNames(0), lcError, sFormName)
+        If ldt IsNot Nothing Then lejvimportac.Properties.DataSource = ldt
+    End Sub
+
+    ''' <summary>Saves as the Save button does.</summary>
+    Private Sub All_Parameter_Save()
+        cmdSave.PerformClick()
+    End Sub
     Friend WithEvents ntxtReligPortNumber As DevExpress.XtraEditors.TextEdit
     Dim sFormName As String = "frmParameter"
     Dim dtGetCompanyDetails As DataTable

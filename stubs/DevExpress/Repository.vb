@@ -500,8 +500,8 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemLookUpEditBase
         Public ReadOnly Property Columns As New LookUpColumnInfoCollection
 
-        ''' <summary>Widens each column to its caption and values.</summary>
-        Public Sub BestFit()
+        ''' <summary>Widens each column to its caption and values; gives the popup's width.</summary>
+        Public Function BestFit() As Integer
             Dim rows = GetRows()
             For Each c In Columns
                 Dim w = TextRenderer.MeasureText(If(c.Caption, ""), Control.DefaultFont).Width
@@ -513,7 +513,8 @@ Namespace DevExpress.XtraEditors.Repository
                 c.Width = w + 8
             Next
             PopupWidth = Columns.Where(Function(c) c.Visible).Sum(Function(c) c.Width)
-        End Sub
+            Return PopupWidth
+        End Function
 
         Public Function GetDataSourceRowByKeyValue(keyValue As Object) As Object
             Return GetRowByKeyValue(keyValue)

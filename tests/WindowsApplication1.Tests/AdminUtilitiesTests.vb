@@ -281,6 +281,42 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
+    ''' <summary>Company Parameter's Edit, then Save: a feature switched on without its value is refused with the screen's
+    ''' message; a changed parameter goes to the database (its files by FTP, its values by the server command) and
+    ''' shows again when the screen opens anew.</summary>
+    <Fact>
+    Public Sub CompanyParameterIsEditedSavedAndShownAgain()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Using New FtpReceiver()
+                Dim screen = Open(Of WindowsApplication1.frmParameter)(menu, "mnucompparameter")
+                Dim button = Function(name As String) CType(screen.Controls.Find(name, True)(0), DevExpress.XtraEditors.SimpleButton)
+                LoginTests.Answering(Sub() button("cmdEdit").PerformClick())
+                Assert.True(button("cmdSave").Enabled)
+                Dim autoSms = CType(screen.Controls.Find("chkautosms", True)(0), DevExpress.XtraEditors.CheckEdit)
+                autoSms.Checked = True
+                Assert.Equal({"Kindly provide the value for Service URL."}, AnsweringYes(Sub() button("cmdSave").PerformClick()))
+                autoSms.Checked = False
+                screen.Controls.Find("ctxtmarginalacprefixsuffix", True)(0).Text = "H21"
+                ' The PAN restriction's choices are hidden strings: the user types it.
+                screen.Controls.Find("cmbPANRestrict", True)(0).Text = "None"
+                Dim shown = AnsweringYes(Sub() button("cmdSave").PerformClick())
+                Assert.Contains("Parameter details saved successfully", shown)
+                Assert.False(button("cmdSave").Enabled)
+                AnsweringYes(Sub() button("cmdExit").PerformClick())
+                CType(Member(menu, "mnucompparameter"), DevExpress.XtraBars.BarItem).Enabled = True
+                screen = Open(Of WindowsApplication1.frmParameter)(menu, "mnucompparameter")
+                Assert.Equal("H21", screen.Controls.Find("ctxtmarginalacprefixsuffix", True)(0).Text)
+                Assert.Equal("2121", screen.Controls.Find("ntxtportnumber", True)(0).Text)
+            End Using
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>The e-mail domain screen adds, refuses again and deletes a domain, after an HO login and after a Branch
     ''' login, whose data calls go through the service's host.</summary>
     <Theory>
