@@ -78,3 +78,93 @@ END $$;
 -- The depository master the client master's load reads for the client's depository role (dpm_satacc_ind: Y, B or
 -- BSDL make it BSDL, NSDL marks an NSDL client); no depository is set up here.
 CREATE TABLE zensatro.dp_mstr (dpm_id numeric, dpm_cd varchar(20), dpm_satacc_ind varchar(4), dpm_deleted_ind numeric);
+
+-- The client master's Save and Delete (FrmClientMaster_New.Save.vb): a client is kept in the client tables the client
+-- reports read (db/129 may define them too, hence IF NOT EXISTS), one row in each by the common client number.
+CREATE TABLE IF NOT EXISTS zensatro.tblclmast (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS cclientcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientname varchar(4000), ADD COLUMN IF NOT EXISTS daccountopendon date,
+    ADD COLUMN IF NOT EXISTS naccounttype integer, ADD COLUMN IF NOT EXISTS cclientstatus varchar(1),
+    ADD COLUMN IF NOT EXISTS cmaker varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblcldetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblcldetails ADD COLUMN IF NOT EXISTS cfirstname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cmiddlename varchar(4000), ADD COLUMN IF NOT EXISTS clastname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpannumber varchar(4000), ADD COLUMN IF NOT EXISTS cmobilenumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cemailid varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblldcldetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000), ADD COLUMN IF NOT EXISTS cfamilycode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cowncode varchar(4000), ADD COLUMN IF NOT EXISTS cterminalid varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblcdslcldetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblcdslcldetails ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientboid varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblnsdlcldetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000);
+
+-- New adds a client under the next common client number, unless its code is another client's; Mod changes the
+-- client of that code. Answers "99" and a message when done, else "01" and the refusal.
+CREATE PROCEDURE zensatro.sp_saveclientmaster(OUT oresult varchar, icmode varchar, icclientcode varchar,
+    icaccounttype varchar, icfirstname varchar, icmiddlename varchar, iclastname varchar, icpan varchar,
+    icmobile varchar, icemail varchar, icfirmnumber varchar, icbranchcode varchar, icfamilycode varchar,
+    icowncode varchar, icterminalid varchar, iccdslbranch varchar, iccdslboid varchar, icnsdlbranch varchar,
+    icuser varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  n numeric;
+  lcname varchar := trim(regexp_replace(concat_ws(' ', icfirstname, icmiddlename, iclastname), ' +', ' ', 'g'));
+BEGIN
+  SELECT ncommonclientnumber INTO n FROM zensatro.tblclmast WHERE upper(cclientcode) = upper(icclientcode);
+  IF icmode = 'New' THEN
+    IF n IS NOT NULL THEN oresult := '01Client Already Present'; RETURN; END IF;
+    SELECT coalesce(max(ncommonclientnumber), 0) + 1 INTO n FROM zensatro.tblclmast;
+    INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode) VALUES (n, icclientcode);
+    INSERT INTO zensatro.tblcldetails (ncommonclientnumber) VALUES (n);
+    INSERT INTO zensatro.tblldcldetails (ncommonclientnumber) VALUES (n);
+    INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber) VALUES (n);
+    INSERT INTO zensatro.tblnsdlcldetails (ncommonclientnumber) VALUES (n);
+    UPDATE zensatro.tblclmast SET daccountopendon = current_date, cclientstatus = 'A', cmaker = icuser
+      WHERE ncommonclientnumber = n;
+  ELSIF n IS NULL THEN
+    oresult := '01No client of code ' || icclientcode; RETURN;
+  END IF;
+  UPDATE zensatro.tblclmast SET cclientname = lcname, naccounttype = nullif(icaccounttype, '')::integer WHERE ncommonclientnumber = n;
+  UPDATE zensatro.tblcldetails SET cfirstname = icfirstname, cmiddlename = icmiddlename, clastname = iclastname,
+    cpannumber = icpan, cmobilenumber = icmobile, cemailid = icemail WHERE ncommonclientnumber = n;
+  UPDATE zensatro.tblldcldetails SET cfirmnumber = icfirmnumber, cbranchcode = icbranchcode,
+    cfamilycode = icfamilycode, cowncode = icowncode, cterminalid = icterminalid WHERE ncommonclientnumber = n;
+  UPDATE zensatro.tblcdslcldetails SET cbranchcode = iccdslbranch, cclientboid = iccdslboid WHERE ncommonclientnumber = n;
+  UPDATE zensatro.tblnsdlcldetails SET cbranchcode = icnsdlbranch WHERE ncommonclientnumber = n;
+  oresult := '99Client ' || icclientcode || ' Saved Successfully';
+END $$;
+
+CREATE PROCEDURE zensatro.sp_deleteclientmaster(OUT oresult varchar, icclientcode varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  n numeric;
+BEGIN
+  SELECT ncommonclientnumber INTO n FROM zensatro.tblclmast WHERE upper(cclientcode) = upper(icclientcode);
+  IF n IS NULL THEN oresult := '01No client of code ' || icclientcode; RETURN; END IF;
+  DELETE FROM zensatro.tblcldetails WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblldcldetails WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblcdslcldetails WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblnsdlcldetails WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblclmast WHERE ncommonclientnumber = n;
+  oresult := '99Client ' || icclientcode || ' Deleted Successfully';
+END $$;
+
+-- The client of this code as the client master shows it on its tabs (its Edit and Delete find it).
+CREATE PROCEDURE zensatro.sp_clientmasterrecord(OUT ocurclient refcursor, icclientcode varchar, OUT oresult varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  OPEN ocurclient FOR
+    SELECT m.cclientcode, m.cclientname, m.naccounttype, d.cfirstname, d.cmiddlename, d.clastname, d.cpannumber,
+           d.cmobilenumber, d.cemailid, l.cfirmnumber, l.cbranchcode, l.cfamilycode, l.cowncode, l.cterminalid,
+           c.cbranchcode AS ccdslbranch, c.cclientboid, n.cbranchcode AS cnsdlbranch
+    FROM zensatro.tblclmast m
+    LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber
+    LEFT JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = m.ncommonclientnumber
+    LEFT JOIN zensatro.tblcdslcldetails c ON c.ncommonclientnumber = m.ncommonclientnumber
+    LEFT JOIN zensatro.tblnsdlcldetails n ON n.ncommonclientnumber = m.ncommonclientnumber
+    WHERE m.cclientcode = icclientcode;
+  oresult := '99~';
+END $$;

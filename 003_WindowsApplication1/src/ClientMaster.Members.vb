@@ -66,13 +66,6 @@ Partial Public Class FrmClientMaster_New
         tbpagDalvezoSpecific.PageVisible = False
     End Sub
 
-    ''' <summary>The menu item that opened the screen: the A/c type change item in that mode, else Client Master Setup.</summary>
-    Public ReadOnly Property Menu As DevExpress.XtraBars.BarButtonItem Implements IMenuDetails.Menu
-        Get
-            If gcClmastOption = "changeactype" Then Return My.Forms.frmMenu.ClientInfoforacchange
-            Return My.Forms.frmMenu.MastInfo
-        End Get
-    End Property
 End Class
 
 Partial Public Class UsrLDDetails
@@ -82,6 +75,8 @@ Partial Public Class UsrLDDetails
     Friend WithEvents Repoldsubbrk1and2 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Friend WithEvents ctxtldnomineepager As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtldnomineetel3 As DevExpress.XtraEditors.TextEdit
+    ' The nominee page the client master's F6 brings forward (FrmClientMaster_New.89).
+    Friend WithEvents tbpgldNomineedetails As DevExpress.XtraLayout.LayoutControlGroup
 End Class
 
 ' The tab user controls are public, as the client master's fields that hold them are.

@@ -95,7 +95,61 @@ Friend Module ClientMasterFormGlobals
     Friend Function getErrLogMsgList(ByVal pcAction As String, ByVal paList As ArrayList, ByVal pcUser As String, ByVal pcCompany As String, ByVal pcFinYear As String, ByVal pnLevel As Integer) As String
         Return "S*"
     End Function
+
+    ' The keyboard piece's (FrmClientMaster_New.89) settings and session: the menu item it was opened from, the mode
+    ' it hands the quick search, the signed-in user's kind (no one is the other program's administrator here) and
+    ' its query encryption, which this program does not use.
+    Friend gstrCurrentMenu As String = ""
+    Friend gstrCallerMode As String = ""
+    Friend garrSettings As String() = Enumerable.Repeat("", 17).ToArray()
+    Friend Enum UserType
+        User
+        Admin
+    End Enum
+    Friend gUserType As UserType = UserType.User
+    Friend gstrEncrypt As Integer
+    Friend gstrRND As String = ""
+    Friend gcn_MASTConnection As Object
+    Friend gblnMASTConnectionState As Boolean
+    Friend garrAcType As String() = {""}
+
+    ' The other program's master-database query: this program's LD_DataTable under the signed-in login.
+    Friend Function INI_MASTConnection(ByVal pcSql As String, ByVal poConnection As Object, ByVal pbState As Boolean, ByVal pcAcType As String, ByRef pcError As String, ByVal pnEncrypt As Integer) As DataTable
+        Return If(LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), pcError), New DataTable)
+    End Function
+    ''' <summary>The first column of the query's first row, or an empty text when there is none.</summary>
+    Friend Function GetQueryResult(ByVal pcSql As String, ByVal poForm As Object) As String
+        Return clsStockHolding.GetRecord(pcSql, 0)
+    End Function
+
+    ''' <summary>Locks (True) or frees (False) a tab's user control, as the A/c change mode does.</summary>
+    Friend Sub DisableUserControl(ByVal poControl As Control, ByVal pbLock As Boolean)
+        poControl.Enabled = Not pbLock
+    End Sub
 End Module
+
+''' <summary>The other program's menu host, through which the keyboard piece names the menu items that open the
+''' client master: this program's menu form.</summary>
+Friend NotInheritable Class Globals
+    Friend Shared ReadOnly Property MenuHost As Globals = New Globals
+    Friend ReadOnly Property MenuGroups As Globals
+        Get
+            Return Me
+        End Get
+    End Property
+    Friend ReadOnly Property Menus As frmMenu
+        Get
+            Return My.Forms.frmMenu
+        End Get
+    End Property
+End Class
+
+''' <summary>The quick search (F10) that the client master and other screens open: this program's common search
+''' under the name they use; mcloption is the kind of record the caller searches for.</summary>
+Friend Class frmQuickSearch
+    Inherits frmCommonSearch
+    Friend mcloption As String = ""
+End Class
 
 ''' <summary>The other program's connection settings that the depository and link look-ups read.</summary>
 Friend NotInheritable Class myPublic

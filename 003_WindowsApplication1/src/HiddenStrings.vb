@@ -97,6 +97,10 @@ Namespace Global
         Public Function getMessages(ByVal n As Integer, ByVal p_cLanguage As String, ByVal p_cDatabase As String) As String
             Return StringTable.GetString(n)
         End Function
+        ' The client master's keyboard piece (FrmClientMaster_New.89): its modes, menu names and quick-search query.
+        Public Function StrRes(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
     End Module
 End Namespace
 

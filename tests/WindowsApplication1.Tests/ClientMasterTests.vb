@@ -118,6 +118,110 @@ Public Class ClientMasterTests
         End Try
     End Sub
 
+    ''' <summary>Presses a key on the client master as the user does (its KeyDown, FrmClientMaster_New.89), answering
+    ''' what it shows and picking this client code where the client browse list opens; gives the messages' texts.</summary>
+    Private Shared Function Press(screen As Form, key As Keys, Optional pick As String = Nothing) As List(Of String)
+        Dim down = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Return OtherMastersTests.Doing(Sub() down.Invoke(screen, {New KeyEventArgs(key)}), pick:=pick)
+    End Function
+
+    ''' <summary>A field of one of the client master's tabs (loUsrGenInfo, loUsrLDDetails, ...).</summary>
+    Private Shared Function Field(Of T As Control)(screen As Form, tab As String, name As String) As T
+        Return Member(Of T)(Member(Of Control)(screen, tab), name)
+    End Function
+    Private Shared Function Field(screen As Form, tab As String, name As String) As Control
+        Return Field(Of Control)(screen, tab, name)
+    End Function
+
+    ''' <summary>Ctrl+N, the client code and a field on each tab (general, L&amp;D, CDSL, NSDL), Ctrl+S: the messages shown.</summary>
+    Private Shared Function EnterNewClient(screen As Form, code As String) As List(Of String)
+        Press(screen, Keys.Control Or Keys.N)
+        Member(Of Control)(screen, "ctxtClientCode").Text = code
+        Field(screen, "loUsrGenInfo", "ctxtGenfirstname").Text = "MEERA"
+        Field(screen, "loUsrGenInfo", "ctxtGenlastname").Text = "IYER"
+        Field(screen, "loUsrGenInfo", "ctxtGenpan").Text = "AAAPI1234K"
+        Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text = "9800000022"
+        Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrLDDetails", "leldfirmname").EditValue = "F22"
+        Field(screen, "loUsrLDDetails", "ctxtldbranchcode").Text = "BR22"
+        Field(screen, "loUsrLDDetails", "ctxtldowncode").Text = code
+        Field(screen, "loUsrCDSLDetails", "ctxtcdslboid").Text = "1201090000000022"
+        Field(screen, "loUsrNSDLDetails", "ctxtnsdlbranch").Text = "NB22"
+        Return Press(screen, Keys.Control Or Keys.S)
+    End Function
+
+    ''' <summary>A new client entered on every tab is saved (Ctrl+N, Ctrl+S), and found again through the client
+    ''' browse list (Ctrl+E), which shows it on every tab.</summary>
+    <Fact>
+    Public Sub NewClientIsSavedAndFoundAgain()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            Assert.Equal({"Client T22NEW Saved Successfully"}, EnterNewClient(screen, "T22NEW"))
+            Assert.False(Member(Of Control)(screen, "ctxtClientCode").Enabled)
+            Field(screen, "loUsrGenInfo", "ctxtGenfirstname").Text = ""
+            Assert.Equal({"Browse : Client Master"}, Press(screen, Keys.Control Or Keys.E, "T22NEW"))
+            Assert.Equal("T22NEW", Member(Of Control)(screen, "ctxtClientCode").Text)
+            Assert.Equal("MEERA IYER", Member(Of Control)(screen, "ctxtclientname").Text)
+            Assert.Equal("AAAPI1234K", Field(screen, "loUsrGenInfo", "ctxtGenpan").Text)
+            Assert.Equal("F22", Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrLDDetails", "leldfirmname").EditValue)
+            Assert.Equal("BR22", Field(screen, "loUsrLDDetails", "ctxtldbranchcode").Text)
+            Assert.Equal("1201090000000022", Field(screen, "loUsrCDSLDetails", "ctxtcdslboid").Text)
+            Assert.Equal("NB22", Field(screen, "loUsrNSDLDetails", "ctxtnsdlbranch").Text)
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>A client found through the browse list (Ctrl+E) is modified and saved (Ctrl+S), then deleted
+    ''' (Ctrl+D, Yes), after which the browse list no longer holds it.</summary>
+    <Fact>
+    Public Sub FoundClientIsModifiedAndDeleted()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            EnterNewClient(screen, "T22MOD")
+            Assert.Equal({"Browse : Client Master"}, Press(screen, Keys.Control Or Keys.E, "T22MOD"))
+            Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text = "9811111122"
+            Field(screen, "loUsrLDDetails", "ctxtldbranchcode").Text = "BR23"
+            Assert.Equal({"Client T22MOD Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text = ""
+            Press(screen, Keys.Control Or Keys.E, "T22MOD")
+            Assert.Equal("9811111122", Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text)
+            Assert.Equal("BR23", Field(screen, "loUsrLDDetails", "ctxtldbranchcode").Text)
+            ' Escape leaves the change and clears the tabs.
+            Press(screen, Keys.Escape)
+            Assert.Equal("", Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text)
+            Assert.Equal({"Browse : Client Master", "Do You Want To Delete Client T22MOD ?", "Client T22MOD Deleted Successfully"},
+                         Press(screen, Keys.Control Or Keys.D, "T22MOD"))
+            Press(screen, Keys.Control Or Keys.E, "T22MOD")
+            Assert.Equal("", Member(Of Control)(screen, "ctxtClientCode").Text)
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>Save refuses a blank client code with the form's own text, and a new client whose code another
+    ''' client has with its own refusal, leaving the entry open.</summary>
+    <Fact>
+    Public Sub BlankOrDuplicateClientCodeIsRefused()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            Assert.Equal({"Please Fill Client Code"}, EnterNewClient(screen, ""))
+            Assert.Equal({"Client T22DUP Saved Successfully"}, EnterNewClient(screen, "T22DUP"))
+            Assert.Equal({"Client Already Present"}, EnterNewClient(screen, "t22dup"))
+            Assert.True(Member(Of Control)(screen, "ctxtClientCode").Enabled)
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
     ''' <summary>Clicks the screen's toolbar button with this name (LDToolBar's buttons on its BarManager).</summary>
     Private Shared Sub Toolbar(screen As Form, name As String)
         Dim manager = Member(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")

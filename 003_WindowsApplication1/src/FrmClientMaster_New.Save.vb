@@ -1,0 +1,141 @@
+' The client master's New, Edit, Save and Delete. The toolbar raises them as events (FrmClientMaster_New.8: btnNew,
+' btnSave, btnEdit, btnDelete) and the keyboard calls them by name (.89: Ctrl+N, Ctrl+S, Ctrl+E, Ctrl+D), but no file
+' held them, nor the Escape reset (ESCfee) and the Ctrl+F and Ctrl+B jumps: written from those callers. A client is
+' kept in this program's client tables (tblclmast with its general, L&D, CDSL and NSDL details, as the client reports
+' read them) through sp_saveclientmaster and sp_deleteclientmaster (db/122_client_master.sql).
+Imports DevExpress.XtraEditors
+
+Partial Public Class FrmClientMaster_New
+    ' mstrOpenMode (.89), which .89's keys follow: empty while no client is entered or edited, else New or Mod.
+    ''' <summary>Clears the tabs and frees the client code for a new client.</summary>
+    Friend Sub NewClient() Handles Me.btnNew
+        ESCfee()
+        mstrOpenMode = g_str_New
+        ctxtClientCode.Enabled = True
+        ctxtClientCode.Focus()
+    End Sub
+
+    ''' <summary>Finds a client through the browse list and shows it for a change; its code stays as it is.</summary>
+    Friend Sub EditClient() Handles Me.btnEdit
+        If Not FindClient() Then Exit Sub
+        mstrOpenMode = g_str_mod
+    End Sub
+
+    ''' <summary>
+    ''' Saves the client entered (New) or changed (Mod): the code may not be blank, the general tab's rules must hold
+    ''' (the first one broken shows its text), and a new client's code may not be another client's.
+    ''' </summary>
+    Friend Sub SaveClient() Handles Me.btnSave
+        If mstrOpenMode = "" Then Exit Sub
+        If ctxtClientCode.Text.Trim() = "" Then
+            XtraMessageBox.Show("Please Fill Client Code", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ctxtClientCode.Focus()
+            Exit Sub
+        End If
+        With loUsrGenInfo.DxValidationProvider1
+            If Not .Validate() Then
+                Dim loField As Control = .GetInvalidControls()(0)
+                XtraMessageBox.Show(.GetValidationRule(loField).ErrorText, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                loField.Focus()
+                Exit Sub
+            End If
+        End With
+        Dim loFields As New ArrayList
+        With loFields
+            .Add("oresult¥O¥C¥")
+            .Add("icmode¥I¥C¥" & mstrOpenMode)
+            .Add("icclientcode¥I¥C¥" & ctxtClientCode.Text.Trim())
+            .Add("icaccounttype¥I¥C¥" & leAcType.EditValue & "")
+            .Add("icfirstname¥I¥C¥" & loUsrGenInfo.ctxtGenfirstname.Text.Trim())
+            .Add("icmiddlename¥I¥C¥" & loUsrGenInfo.ctxtGenmiddlename.Text.Trim())
+            .Add("iclastname¥I¥C¥" & loUsrGenInfo.ctxtGenlastname.Text.Trim())
+            .Add("icpan¥I¥C¥" & loUsrGenInfo.ctxtGenpan.Text.Trim())
+            .Add("icmobile¥I¥C¥" & loUsrGenInfo.ctxtGenmobileno.Text.Trim())
+            .Add("icemail¥I¥C¥" & loUsrGenInfo.ctxtGencorreemail.Text.Trim())
+            .Add("icfirmnumber¥I¥C¥" & If(loUsrLDDetails.leldfirmname.EditValue, "").ToString())
+            .Add("icbranchcode¥I¥C¥" & loUsrLDDetails.ctxtldbranchcode.Text.Trim())
+            .Add("icfamilycode¥I¥C¥" & loUsrLDDetails.ctxtldfamilycode.Text.Trim())
+            .Add("icowncode¥I¥C¥" & loUsrLDDetails.ctxtldowncode.Text.Trim())
+            .Add("icterminalid¥I¥C¥" & loUsrLDDetails.ctxtldterminalID.Text.Trim())
+            .Add("iccdslbranch¥I¥C¥" & loUsrCDSLDetails.ctxtcdslbranchcode.Text.Trim())
+            .Add("iccdslboid¥I¥C¥" & loUsrCDSLDetails.ctxtcdslboid.Text.Trim())
+            .Add("icnsdlbranch¥I¥C¥" & loUsrNSDLDetails.ctxtnsdlbranch.Text.Trim())
+            .Add("icuser¥I¥C¥" & gcUserId)
+        End With
+        ' The answer starts with its status, 99 when the client is kept, then its message.
+        Dim lcResult As String = CStr(LD_ExecProcedure("ZENSATRO.sp_saveclientmaster", loFields, gcUserId, gcUserPass, gcDataString(0), 1))
+        XtraMessageBox.Show(lcResult.Substring(2), Me.Text, MessageBoxButtons.OK)
+        If lcResult.StartsWith("99") Then
+            mstrOpenMode = ""
+            ctxtClientCode.Enabled = False
+        Else
+            ctxtClientCode.Focus()
+        End If
+    End Sub
+
+    ''' <summary>Finds a client through the browse list and deletes it once the user confirms.</summary>
+    Friend Sub DeleteClient() Handles Me.btnDelete
+        If Not FindClient() Then Exit Sub
+        If XtraMessageBox.Show("Do You Want To Delete Client " & ctxtClientCode.Text.Trim() & " ?", Me.Text, MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+        Dim loFields As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & ctxtClientCode.Text.Trim()}
+        Dim lcResult As String = CStr(LD_ExecProcedure("ZENSATRO.sp_deleteclientmaster", loFields, gcUserId, gcUserPass, gcDataString(0), 1))
+        XtraMessageBox.Show(lcResult.Substring(2), Me.Text, MessageBoxButtons.OK)
+        If lcResult.StartsWith("99") Then ESCfee()
+    End Sub
+
+    ''' <summary>Escape's reset: clears every tab, locks the client code and leaves the open mode.</summary>
+    Friend Sub ESCfee()
+        Call New LDcommonFunctions().LD_ClearControls(Me)
+        ctxtClientCode.Enabled = False
+        mstrOpenMode = ""
+    End Sub
+
+    ''' <summary>Ctrl+F: the L&amp;D tab, whose pages hold the client's brokerage and charges.</summary>
+    Friend Sub ShowMiscFees()
+        TabControl.SelectedTabPage = tablddetails
+    End Sub
+
+    ''' <summary>Ctrl+B: the client's bank accounts on the L&amp;D tab.</summary>
+    Friend Sub ShowBankDetails()
+        TabControl.SelectedTabPage = tablddetails
+        loUsrLDDetails.grConldbankdetails.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Lists the clients (code, name) for the user to pick one and shows it on the tabs; False when none is picked.
+    ''' </summary>
+    Private Function FindClient() As Boolean
+        Dim loBrowse As New FrmCommonBrowse
+        With loBrowse
+            .pcBrowFormCap = "Browse : Client Master"
+            .pcColWidth = "100,300"
+            .pcBrowQuery = "select cclientcode as ""Client Code"", cclientname as ""Client Name"" from tblclmast order by cclientcode"
+            .ShowDialog(Me)
+        End With
+        If loBrowse.pcBrowRetString = "" Then Return False
+        ESCfee()
+        Dim loFields As New ArrayList From {"ocurclient¥O¥R¥", "icclientcode¥I¥C¥" & loBrowse.pcBrowRetString, "oresult¥O¥C¥"}
+        Dim ldtClient = TryCast(LD_ExecProcedure("ZENSATRO.sp_clientmasterrecord", loFields, gcUserId, gcUserPass, gcDataString(0), 3), DataTable)
+        If ldtClient Is Nothing OrElse ldtClient.Rows.Count = 0 Then Return False
+        With ldtClient.Rows(0)
+            ctxtClientCode.Text = .Item("cclientcode").ToString()
+            ctxtclientname.Text = .Item("cclientname").ToString()
+            leAcType.EditValue = .Item("naccounttype")
+            loUsrGenInfo.ctxtGenfirstname.Text = .Item("cfirstname").ToString()
+            loUsrGenInfo.ctxtGenmiddlename.Text = .Item("cmiddlename").ToString()
+            loUsrGenInfo.ctxtGenlastname.Text = .Item("clastname").ToString()
+            loUsrGenInfo.ctxtGenpan.Text = .Item("cpannumber").ToString()
+            loUsrGenInfo.ctxtGenmobileno.Text = .Item("cmobilenumber").ToString()
+            loUsrGenInfo.ctxtGencorreemail.Text = .Item("cemailid").ToString()
+            loUsrLDDetails.leldfirmname.EditValue = .Item("cfirmnumber").ToString()
+            loUsrLDDetails.ctxtldbranchcode.Text = .Item("cbranchcode").ToString()
+            loUsrLDDetails.ctxtldfamilycode.Text = .Item("cfamilycode").ToString()
+            loUsrLDDetails.ctxtldowncode.Text = .Item("cowncode").ToString()
+            loUsrLDDetails.ctxtldterminalID.Text = .Item("cterminalid").ToString()
+            loUsrCDSLDetails.ctxtcdslbranchcode.Text = .Item("ccdslbranch").ToString()
+            loUsrCDSLDetails.ctxtcdslboid.Text = .Item("cclientboid").ToString()
+            loUsrNSDLDetails.ctxtnsdlbranch.Text = .Item("cnsdlbranch").ToString()
+        End With
+        Return True
+    End Function
+End Class
