@@ -80,7 +80,8 @@ END $$;
 CREATE TABLE zensatro.dp_mstr (dpm_id numeric, dpm_cd varchar(20), dpm_satacc_ind varchar(4), dpm_deleted_ind numeric);
 
 -- The client master's Save and Delete (FrmClientMaster_New.Save.vb): a client is kept in the client tables the client
--- reports read (db/129 may define them too, hence IF NOT EXISTS), one row in each by the common client number.
+-- reports read (db/129 may define them too, hence IF NOT EXISTS), one row in each by the common client number; its
+-- KRA and FATCA fields go with its general ones.
 CREATE TABLE IF NOT EXISTS zensatro.tblclmast (ncommonclientnumber numeric);
 ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS cclientcode varchar(4000),
     ADD COLUMN IF NOT EXISTS cclientname varchar(4000), ADD COLUMN IF NOT EXISTS daccountopendon date,
@@ -90,7 +91,9 @@ CREATE TABLE IF NOT EXISTS zensatro.tblcldetails (ncommonclientnumber numeric);
 ALTER TABLE zensatro.tblcldetails ADD COLUMN IF NOT EXISTS cfirstname varchar(4000),
     ADD COLUMN IF NOT EXISTS cmiddlename varchar(4000), ADD COLUMN IF NOT EXISTS clastname varchar(4000),
     ADD COLUMN IF NOT EXISTS cpannumber varchar(4000), ADD COLUMN IF NOT EXISTS cmobilenumber varchar(4000),
-    ADD COLUMN IF NOT EXISTS cemailid varchar(4000);
+    ADD COLUMN IF NOT EXISTS cemailid varchar(4000), ADD COLUMN IF NOT EXISTS ckraapplno varchar(4000),
+    ADD COLUMN IF NOT EXISTS cipvempcode varchar(4000), ADD COLUMN IF NOT EXISTS cplaceofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxpayerid varchar(4000);
 CREATE TABLE IF NOT EXISTS zensatro.tblldcldetails (ncommonclientnumber numeric);
 ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000),
     ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000), ADD COLUMN IF NOT EXISTS cfamilycode varchar(4000),
@@ -105,7 +108,8 @@ ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS cbranchcode varch
 -- client of that code. Answers "99" and a message when done, else "01" and the refusal.
 CREATE PROCEDURE zensatro.sp_saveclientmaster(OUT oresult varchar, icmode varchar, icclientcode varchar,
     icaccounttype varchar, icfirstname varchar, icmiddlename varchar, iclastname varchar, icpan varchar,
-    icmobile varchar, icemail varchar, icfirmnumber varchar, icbranchcode varchar, icfamilycode varchar,
+    icmobile varchar, icemail varchar, ickraapplno varchar, icipvempcode varchar, icplaceofbirth varchar,
+    ictaxpayerid varchar, icfirmnumber varchar, icbranchcode varchar, icfamilycode varchar,
     icowncode varchar, icterminalid varchar, iccdslbranch varchar, iccdslboid varchar, icnsdlbranch varchar,
     icuser varchar)
 LANGUAGE plpgsql SECURITY DEFINER AS $$
@@ -129,7 +133,8 @@ BEGIN
   END IF;
   UPDATE zensatro.tblclmast SET cclientname = lcname, naccounttype = nullif(icaccounttype, '')::integer WHERE ncommonclientnumber = n;
   UPDATE zensatro.tblcldetails SET cfirstname = icfirstname, cmiddlename = icmiddlename, clastname = iclastname,
-    cpannumber = icpan, cmobilenumber = icmobile, cemailid = icemail WHERE ncommonclientnumber = n;
+    cpannumber = icpan, cmobilenumber = icmobile, cemailid = icemail, ckraapplno = ickraapplno,
+    cipvempcode = icipvempcode, cplaceofbirth = icplaceofbirth, ctaxpayerid = ictaxpayerid WHERE ncommonclientnumber = n;
   UPDATE zensatro.tblldcldetails SET cfirmnumber = icfirmnumber, cbranchcode = icbranchcode,
     cfamilycode = icfamilycode, cowncode = icowncode, cterminalid = icterminalid WHERE ncommonclientnumber = n;
   UPDATE zensatro.tblcdslcldetails SET cbranchcode = iccdslbranch, cclientboid = iccdslboid WHERE ncommonclientnumber = n;
@@ -158,7 +163,7 @@ LANGUAGE plpgsql AS $$
 BEGIN
   OPEN ocurclient FOR
     SELECT m.cclientcode, m.cclientname, m.naccounttype, d.cfirstname, d.cmiddlename, d.clastname, d.cpannumber,
-           d.cmobilenumber, d.cemailid, l.cfirmnumber, l.cbranchcode, l.cfamilycode, l.cowncode, l.cterminalid,
+           d.cmobilenumber, d.cemailid, d.ckraapplno, d.cipvempcode, d.cplaceofbirth, d.ctaxpayerid, l.cfirmnumber, l.cbranchcode, l.cfamilycode, l.cowncode, l.cterminalid,
            c.cbranchcode AS ccdslbranch, c.cclientboid, n.cbranchcode AS cnsdlbranch
     FROM zensatro.tblclmast m
     LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber

@@ -1,7 +1,7 @@
 ' The client master's New, Edit, Save and Delete. The toolbar raises them as events (FrmClientMaster_New.8: btnNew,
 ' btnSave, btnEdit, btnDelete) and the keyboard calls them by name (.89: Ctrl+N, Ctrl+S, Ctrl+E, Ctrl+D), but no file
 ' held them, nor the Escape reset (ESCfee) and the Ctrl+F and Ctrl+B jumps: written from those callers. A client is
-' kept in this program's client tables (tblclmast with its general, L&D, CDSL and NSDL details, as the client reports
+' kept in this program's client tables (tblclmast with its general, KRA, FATCA, L&D, CDSL and NSDL details, as the client reports
 ' read them) through sp_saveclientmaster and sp_deleteclientmaster (db/122_client_master.sql).
 Imports DevExpress.XtraEditors
 
@@ -52,6 +52,10 @@ Partial Public Class FrmClientMaster_New
             .Add("icpan¥I¥C¥" & loUsrGenInfo.ctxtGenpan.Text.Trim())
             .Add("icmobile¥I¥C¥" & loUsrGenInfo.ctxtGenmobileno.Text.Trim())
             .Add("icemail¥I¥C¥" & loUsrGenInfo.ctxtGencorreemail.Text.Trim())
+            .Add("ickraapplno¥I¥C¥" & loUsrKRADetails.ctxtfhkraapplno.Text.Trim())
+            .Add("icipvempcode¥I¥C¥" & loUsrKRADetails.ctxtIPVEMPCode.Text.Trim())
+            .Add("icplaceofbirth¥I¥C¥" & loUsrFATCADet.ctxtFatcaPlaceofBirth.Text.Trim())
+            .Add("ictaxpayerid¥I¥C¥" & loUsrFATCADet.ctxtFatcaTaxPayID1.Text.Trim())
             .Add("icfirmnumber¥I¥C¥" & If(loUsrLDDetails.leldfirmname.EditValue, "").ToString())
             .Add("icbranchcode¥I¥C¥" & loUsrLDDetails.ctxtldbranchcode.Text.Trim())
             .Add("icfamilycode¥I¥C¥" & loUsrLDDetails.ctxtldfamilycode.Text.Trim())
@@ -127,6 +131,10 @@ Partial Public Class FrmClientMaster_New
             loUsrGenInfo.ctxtGenpan.Text = .Item("cpannumber").ToString()
             loUsrGenInfo.ctxtGenmobileno.Text = .Item("cmobilenumber").ToString()
             loUsrGenInfo.ctxtGencorreemail.Text = .Item("cemailid").ToString()
+            loUsrKRADetails.ctxtfhkraapplno.Text = .Item("ckraapplno").ToString()
+            loUsrKRADetails.ctxtIPVEMPCode.Text = .Item("cipvempcode").ToString()
+            loUsrFATCADet.ctxtFatcaPlaceofBirth.Text = .Item("cplaceofbirth").ToString()
+            loUsrFATCADet.ctxtFatcaTaxPayID1.Text = .Item("ctaxpayerid").ToString()
             loUsrLDDetails.leldfirmname.EditValue = .Item("cfirmnumber").ToString()
             loUsrLDDetails.ctxtldbranchcode.Text = .Item("cbranchcode").ToString()
             loUsrLDDetails.ctxtldfamilycode.Text = .Item("cfamilycode").ToString()

@@ -133,7 +133,7 @@ Public Class ClientMasterTests
         Return Field(Of Control)(screen, tab, name)
     End Function
 
-    ''' <summary>Ctrl+N, the client code and a field on each tab (general, L&amp;D, CDSL, NSDL), Ctrl+S: the messages shown.</summary>
+    ''' <summary>Ctrl+N, the client code and fields on each tab (general, KRA, FATCA, L&amp;D, CDSL, NSDL), Ctrl+S: the messages shown.</summary>
     Private Shared Function EnterNewClient(screen As Form, code As String) As List(Of String)
         Press(screen, Keys.Control Or Keys.N)
         Member(Of Control)(screen, "ctxtClientCode").Text = code
@@ -141,6 +141,8 @@ Public Class ClientMasterTests
         Field(screen, "loUsrGenInfo", "ctxtGenlastname").Text = "IYER"
         Field(screen, "loUsrGenInfo", "ctxtGenpan").Text = "AAAPI1234K"
         Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text = "9800000022"
+        Field(screen, "loUsrKRADetails", "ctxtfhkraapplno").Text = "KRA22"
+        Field(screen, "loUsrFATCADet", "ctxtFatcaPlaceofBirth").Text = "PUNE"
         Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrLDDetails", "leldfirmname").EditValue = "F22"
         Field(screen, "loUsrLDDetails", "ctxtldbranchcode").Text = "BR22"
         Field(screen, "loUsrLDDetails", "ctxtldowncode").Text = code
@@ -165,6 +167,8 @@ Public Class ClientMasterTests
             Assert.Equal("T22NEW", Member(Of Control)(screen, "ctxtClientCode").Text)
             Assert.Equal("MEERA IYER", Member(Of Control)(screen, "ctxtclientname").Text)
             Assert.Equal("AAAPI1234K", Field(screen, "loUsrGenInfo", "ctxtGenpan").Text)
+            Assert.Equal("KRA22", Field(screen, "loUsrKRADetails", "ctxtfhkraapplno").Text)
+            Assert.Equal("PUNE", Field(screen, "loUsrFATCADet", "ctxtFatcaPlaceofBirth").Text)
             Assert.Equal("F22", Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrLDDetails", "leldfirmname").EditValue)
             Assert.Equal("BR22", Field(screen, "loUsrLDDetails", "ctxtldbranchcode").Text)
             Assert.Equal("1201090000000022", Field(screen, "loUsrCDSLDetails", "ctxtcdslboid").Text)
