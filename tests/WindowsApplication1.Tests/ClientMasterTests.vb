@@ -87,7 +87,7 @@ Public Class ClientMasterTests
 
     ''' <summary>A field marked mandatory for the L&amp;D program (a tblcolumns row, as Set Mandatory Fields marks it) may
     ''' not stay blank on the client master, nor the mobile number where the parameters make it mandatory: the general
-    ''' tab's check fails on them with the form's own text until they are filled.</summary>
+    ''' tab's check fails on them with the form's own text, and Save refuses the client with it, until they are filled.</summary>
     <Fact>
     Public Sub FieldMarkedMandatoryMayNotStayBlank()
         LogIn()
@@ -108,6 +108,10 @@ Public Class ClientMasterTests
             Assert.False(check.Validate())
             Assert.Equal({firstName, mobile}, check.GetInvalidControls())
             Assert.Equal("This value is required", check.GetValidationRule(firstName).ErrorText)
+            ' Save refuses the new client with the rule's text.
+            Press(screen, Keys.Control Or Keys.N)
+            Member(Of Control)(screen, "ctxtClientCode").Text = "T22MAN"
+            Assert.Equal({"This value is required"}, Press(screen, Keys.Control Or Keys.S))
             firstName.Text = "ASHA"
             mobile.Text = "9800000001"
             Assert.True(check.Validate())
