@@ -152,4 +152,15 @@ Partial Class FrmBrokFileGen
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents StyleController1 As DevExpress.XtraEditors.StyleController
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grConMain As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwMain As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents CmdGetData As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdGenerate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Private components As System.ComponentModel.IContainer
 End Class

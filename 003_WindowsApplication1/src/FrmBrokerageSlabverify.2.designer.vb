@@ -498,4 +498,35 @@ Partial Class FrmBrokerageSlabverify
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents lblRecordsVerified As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents lblTotalRecordstoVerify As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblText1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents lblText2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents nchkVerifyAllRecords As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents imgVeriyClientDetails As DevExpress.Utils.ImageCollection
+    Friend WithEvents cmdExcel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents DxValidationProvider As DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider
+    Friend WithEvents lblbroktype As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lecytevo As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grConVerifyBrokerage As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwVerifyBrokerage As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CBROKECODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CBROKNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NVERIFY As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepVerify As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCLCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Cfirmnumber As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NREJECT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepReject As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents ReMemoExEdit As DevExpress.XtraEditors.Repository.RepositoryItemMemoExEdit
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Private components As System.ComponentModel.IContainer
 End Class

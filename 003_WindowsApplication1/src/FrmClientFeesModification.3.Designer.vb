@@ -877,4 +877,8 @@ Partial Class FrmClientFeesModification
 
     End Sub
 
+    Private WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Private components As System.ComponentModel.IContainer
 End Class

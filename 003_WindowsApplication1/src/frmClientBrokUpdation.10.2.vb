@@ -60,11 +60,11 @@ Partial Public Class frmClientBrokUpdation
 		End Try
 	End Sub
 
-	Private Delegate Sub frmBrowseEventHandler()
-	Private Delegate Sub frmEditEventHandler()
-	Private Delegate Sub frmExitEventHandler()
-	Private Delegate Sub frmFindEventHandler()
-	Private Delegate Sub frmRefreshEventHandler()
-	Private Delegate Sub frmSaveEventHandler()
+	Public Delegate Sub frmBrowseEventHandler()
+	Public Delegate Sub frmEditEventHandler()
+	Public Delegate Sub frmExitEventHandler()
+	Public Delegate Sub frmFindEventHandler()
+	Public Delegate Sub frmRefreshEventHandler()
+	Public Delegate Sub frmSaveEventHandler()
 
 End Class

@@ -6,9 +6,6 @@ Partial Public Class frmClientBrokUpdation
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Private repoleldturnbrok,
-            repoleldextrabrok,
-            repolelddelbrok As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
 
     Private Sub leAccountType_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles leAcType.HandleCreated
         Dim lcquery As String = ""

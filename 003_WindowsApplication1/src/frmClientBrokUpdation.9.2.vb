@@ -380,7 +380,7 @@ Partial Public Class frmClientBrokUpdation
             lcdeleterowid = sender.GetRowCellValue(sender.FocusedRowHandle, "CROWID")
             lcvaliduptodate = sender.GetRowCellValue(sender.FocusedRowHandle, "DVALIDUPTO")
             lnrowid = sender.FocusedRowHandle
-            result.Items.Add(New DevExpress.Utils.Menu.DXMenuItem("Delete", AddressOf jn))
+            result.Items.Add(New DevExpress.Utils.Menu.DXMenuItem("Delete", AddressOf deleterow))
 
             e.Menu = result
         End If

@@ -828,4 +828,57 @@ Partial Class frmLDBrokSlabClientverify
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents Pnldate As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ddptodt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpfromdt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblfromdt As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents lbltodt As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents nchkVerifyAllRecords As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents stccCheckController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdExcel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents StyleController1 As DevExpress.XtraEditors.StyleController
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblRecordsVerified As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblText2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTotalRecordstoVerify As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblText1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents tabMain As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tbpagAuditDetails As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grConJobbing As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwJobbing As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents XtraTabPage1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grConCarryForward As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwCarry As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents XtraTabPage2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grConDelivery As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwDelivery As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents XtraTabPage3 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grConExtraBrok As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwExtra As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents XtraTabPage4 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grConTurnOverBrok As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwTurnOverBrok As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents chkentirefamily As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ccbofamily As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnlTop As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grConBrokVerifyClient As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwBrokVerifyClient As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CLDOWNCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCLIENTNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CFIRMNUMBER As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NVERIFY As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepVerify As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NREJECT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repChkReject As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Private components As System.ComponentModel.IContainer
 End Class

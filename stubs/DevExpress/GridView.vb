@@ -456,7 +456,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         ''' <summary>Writes a cell into the bound row and raises CellValueChanged.</summary>
-        Public Sub SetRowCellValue(rowHandle As Integer, column As Object, value As Object)
+        Private Sub SetRowCellValue(rowHandle As Integer, column As Object, value As Object)
             Dim r = GetRow(rowHandle)
             If r Is Nothing Then Return
             Dim field = FieldOf(column)
@@ -791,6 +791,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Public Class OptionsEditForm
         Public Property ShowOnDoubleClick As DefaultBoolean
         Public Property EditFormColumnCount As Integer = 3
+        Public Property ShowOnEnterKey As DefaultBoolean
+        ''' <summary>Whether a column shows on the edit form (the column's OptionsEditForm).</summary>
+        Public Property Visible As DefaultBoolean
     End Class
 
     Public Enum DrawFocusRectStyle
