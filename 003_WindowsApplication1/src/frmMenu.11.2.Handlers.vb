@@ -54,22 +54,6 @@ Partial Public Class frmMenu
         mnuldcompany.Enabled = False
     End Sub
 
-    Private Sub mnuBrokslabverify_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokslabverify.ItemClick
-        Dim lcmenuname As String = "Brokslabverify"
-        Dim lcformName As String = "Brokerage Slab Verify"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            FrmBrokerageSlabverify.MdiParent = Me
-            mnuBrokslabverify.Enabled = False
-            FrmBrokerageSlabverify.Show()
-        End If
-    End Sub
-
     Private Sub mnuBrokslabtransmit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokslabtransmit.ItemClick
         Dim lcmenuname As String = "Brokslabtransmit"
         Dim lcformName As String = "Brokerage Slab Transmit"
@@ -125,47 +109,6 @@ Partial Public Class frmMenu
         Call MainformDisplay()
         FrmMailMergeNewRichedit.MdiParent = Me
         FrmMailMergeNewRichedit.Show()
-    End Sub
-
-    Private Sub mnuclverifyforbrokmodification_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclverifyforbrokmodification.ItemClick
-        Dim lcmenuname As String = "ClientBrokVerify"
-        Dim lcformName As String = "Client Brokerage Slab Verify"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            ' A new instance is made on each click. mcOption must be set before Show so the form
-            ' opens in Verify mode. The local name hides the default instance
-            ' FrmBrokerageSlabverify used by the Brokerage Slab Verify menu.
-            Dim FrmBrokerageSlabverify As New frmLDBrokSlabClientverify
-            FrmBrokerageSlabverify.mcOption = "Verify"
-            FrmBrokerageSlabverify.MdiParent = Me
-            FrmBrokerageSlabverify.Show()
-            mnuclverifyforbrokmodification.Enabled = False
-        End If
-    End Sub
-
-    Private Sub mnucltransmitbrokmodification_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucltransmitbrokmodification.ItemClick
-        Dim lcmenuname As String = "ClientBrokTransmit"
-        Dim lcformName As String = "Client Brokerage Slab Transmit"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            ' Same form class as the client verify menu, opened in Transmit mode. mcOption is set
-            ' before Show.
-            Dim FrmBrokerageSlabTransmit As New frmLDBrokSlabClientverify
-            FrmBrokerageSlabTransmit.mcOption = "Transmit"
-            FrmBrokerageSlabTransmit.MdiParent = Me
-            FrmBrokerageSlabTransmit.Show()
-            mnucltransmitbrokmodification.Enabled = False
-        End If
     End Sub
 
     Private Sub mnuldclbrokchange_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokchange.ItemClick

@@ -169,4 +169,16 @@ Partial Public Class frmMenu
         mnuDerivativesMVMMargin.Enabled = False
     End Sub
 
+    Private Sub mnuClientFeesMidification_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuClientFeesMidification.ItemClick
+        ' Referring to the form by its type name uses the Visual Basic default instance, so there
+        ' is one shared object per form type. Once it is closed and disposed, the next access
+        ' creates a new one. This file never re-enables the menu item, so it stays disabled after
+        ' the screen closes.
+        MainformDisplay()
+        ' MdiParent is set before Show so the form opens inside the main window and not as a
+        ' separate top-level window.
+        FrmClientFeesModification.MdiParent = Me
+        FrmClientFeesModification.Show()
+        mnuClientFeesMidification.Enabled = False
+    End Sub
 End Class

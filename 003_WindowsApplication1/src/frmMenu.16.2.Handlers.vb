@@ -277,19 +277,6 @@ Partial Public Class frmMenu
         mnuDalvezoBulkImp.Enabled = False
     End Sub
 
-    Private Sub mnuClientBrokUpdation_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuClientBrokUpdation.ItemClick
-        Dim lcMenuName As String = "CLIENTBROKUPDATION"
-        Dim lcSpecname As String = ""
-
-        If Not Checkrole(lcMenuName, lcSpecname) Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        frmClientBrokUpdation.MdiParent = Me
-        frmClientBrokUpdation.Show()
-        mnuClientBrokUpdation.Enabled = False
-    End Sub
-
     Private Sub mnuExpUtiNorkom_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuExpUtiNorkom.ItemClick
         Dim lcMenuName As String = "EXPUTIFILES"
         Dim lcSpecname As String = ""

@@ -37,23 +37,6 @@ Partial Public Class frmMenu
         mnuOmenesysPOAExport.Enabled = False
     End Sub
 
-    Private Sub mnuBrokerageRedem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuBrokerageRedem.ItemClick
-        ' These brokerage windows are shown without disabling their menu items, unlike the
-        ' single-use commands below.
-        FrmBrokerageRedem.MdiParent = Me
-        FrmBrokerageRedem.Show()
-    End Sub
-
-    Private Sub mnuBrokerageRedemconf_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuBrokerageRedemconf.ItemClick
-        FrmBrokRedemConf.MdiParent = Me
-        FrmBrokRedemConf.Show()
-    End Sub
-
-    Private Sub mnuBrokFileGen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuBrokFileGen.ItemClick
-        FrmBrokFileGen.MdiParent = Me
-        FrmBrokFileGen.Show()
-    End Sub
-
     Private Sub mnuRecieptExport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRecieptExport.ItemClick
         frmReceiptFileExport.MdiParent = Me
         frmReceiptFileExport.Show()

@@ -136,4 +136,20 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuBrokerageRedem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuBrokerageRedem.ItemClick
+        ' These brokerage windows are shown without disabling their menu items, unlike the
+        ' single-use commands below.
+        FrmBrokerageRedem.MdiParent = Me
+        FrmBrokerageRedem.Show()
+    End Sub
+
+    Private Sub mnuBrokerageRedemconf_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuBrokerageRedemconf.ItemClick
+        FrmBrokRedemConf.MdiParent = Me
+        FrmBrokRedemConf.Show()
+    End Sub
+
+    Private Sub mnuBrokFileGen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuBrokFileGen.ItemClick
+        FrmBrokFileGen.MdiParent = Me
+        FrmBrokFileGen.Show()
+    End Sub
 End Class
