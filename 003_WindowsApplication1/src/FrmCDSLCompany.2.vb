@@ -73,7 +73,7 @@ Partial Public Class FrmCDSLCompany
 #Region " On Form Control Events"
 
 #Region " On Form ReFresh Events "
-    Public Sub DisplayRecord(Optional Lnstr As Integer = 0, Optional pFirmNo As String = Nothing) Implements IZensatroOperation.DisplayRecord
+    Public Sub DisplayRecord(Optional Lnstr As Integer = 0, Optional pFirmNo As String = Nothing)
         Dim LoDataTable As System.Data.DataTable
         Dim LcSQLQuery As String
         Dim LsPrimKeyValue As Object

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports CCMService.Common
 Partial Public Class FrmCDSLCompany
     Inherits FrmCDSLBase
-    Implements IZensatroOperation, IDpForm, IOperationRole
+    Implements IZensatroOperation, IChangeDepository, IOperationRole
 
     Private lobjCDSLMasterDetails As TORVEDOR.clsCDSLMasterdetails
 
@@ -71,18 +71,18 @@ Partial Public Class FrmCDSLCompany
         TabbedCtrlOtherInfo.SelectedTabPageIndex = 0
     End Sub
 
-    Public Sub OnAdd() Implements IZensatroOperation.OnAdd
+    Public Sub OnAdd()
         ' New records default to today's date with no time part.
         dteRegistrationDate.EditValue = Today.Date
         ntxtDpId.Focus()
 
     End Sub
-    Public Sub OnEdit() Implements IZensatroOperation.OnEdit
+    Public Sub OnEdit()
         ' The DP id can be typed only when adding; during edit it stays locked.
         ntxtDpId.Enabled = False
         ctxtCompName.Focus()
     End Sub
-    Public Sub OnBrowse() Implements IZensatroOperation.OnBrowse
+    Public Sub OnBrowse()
         Dim lcarr As String()
         Dim lcQuery As String
         lcQuery = GetDisplayQuery(2)
@@ -115,7 +115,7 @@ Partial Public Class FrmCDSLCompany
             RemoveHandler .grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
         End With
     End Sub
-    Public Sub OnFind() Implements IZensatroOperation.OnFind
+    Public Sub OnFind()
         Dim lcarr As String()
         Dim lcQuery As String
         lcQuery = GetDisplayQuery(3)
@@ -156,7 +156,7 @@ Partial Public Class FrmCDSLCompany
         End With
     End Sub
 
-    Public Sub OnDelete() Implements IZensatroOperation.OnDelete
+    Public Sub OnDelete()
         Dim pcRetStr As String = String.Empty
         ' Delete also goes through mcSaveOne. The form is reset only when it returns True, but any
         ' returned message is shown either way.
@@ -170,7 +170,7 @@ Partial Public Class FrmCDSLCompany
         End If
 
     End Sub
-    Public Sub OnSave() Implements IZensatroOperation.OnSave
+    Public Sub OnSave()
         Dim pcRetStr As String
         ' Yes saves, No discards by resetting the form, and any other answer leaves the form as it
         ' is.
@@ -191,10 +191,10 @@ Partial Public Class FrmCDSLCompany
             CommonAfterOperation(Nothing)
         End If
     End Sub
-    Public Sub OnExcel() Implements IZensatroOperation.OnExcel
+    Public Sub OnExcel()
 
     End Sub
-    Public Sub OnRefresh() Implements IZensatroOperation.OnRefresh
+    Public Sub OnRefresh()
 
     End Sub
 #Region "OperationMethods"
@@ -257,14 +257,14 @@ Partial Public Class FrmCDSLCompany
 #End Region
 
 
-    Public Sub AssignRequiredDp() Implements IDpForm.AssignRequiredDp
+    Public Sub AssignRequiredDp() Implements IChangeDepository.AssignRequiredDp
 
         'Will default Bardepository to Cdsl
         DpShown = New CCMDPBase.DpDetail(CCMDPBase.Depository.CDSL, Me)
         DpShown = New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL, GetType(FrmNSDLCompany))
     End Sub
 
-    Public Sub ChangeCurrentDp() Implements IDpForm.ChangeCurrentDp
+    Public Sub ChangeCurrentDp() Implements IChangeDepository.ChangeCurrentDp
         pcChangeCurrentDp()
     End Sub
 

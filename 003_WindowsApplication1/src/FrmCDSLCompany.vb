@@ -4,7 +4,7 @@ Imports TORVEDOR.clsCDSLMasterdetails.objcdslcompaddress
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmCDSLCompany
     Inherits FrmCDSLBase
-    Implements IZensatroOperation, IVerify, IOperationRole
+    Implements IZensatroOperation, IOperationRole
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

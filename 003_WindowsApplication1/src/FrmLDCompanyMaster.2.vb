@@ -13,7 +13,7 @@ Imports System.Drawing.Text
 Imports DevExpress.XtraEditors
 
 Partial Public Class FrmLDCompanyMaster
-    Inherits clientlevel.FrmLdBase
+    Inherits FrmLdBase
     Implements IZensatroOperation
     Implements IOperationRole
 

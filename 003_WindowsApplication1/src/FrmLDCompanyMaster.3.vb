@@ -11,7 +11,7 @@ Partial Public Class FrmLDCompanyMaster
     ''' Shows one row of moDataTable, picked by Lnstr, and of its company rows the one whose firm
     ''' number equals pFirmNo, or the first row if pFirmNo is Nothing.
     ''' </summary>
-    Public Sub DisplayRecord(Optional Lnstr As Integer = 0, Optional pFirmNo As String = Nothing) Implements IZensatroOperation.DisplayRecord
+    Public Sub DisplayRecord(Optional Lnstr As Integer = 0, Optional pFirmNo As String = Nothing)
         ' With no browse rows there is no company code to look up, so no query is run.
         If moDataTable.Rows.Count = 0 Then
             Return

@@ -27,6 +27,7 @@ Partial Public Class FrmLdDirectClientMaster
     End Sub
 
     'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents leDpId As DevExpress.XtraEditors.GridLookUpEdit

@@ -5,15 +5,15 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraEditors.Repository
 Imports CCMService.Common
 
-Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatroOperation, IDpOperation, IOperationRole, IMenuDetails
+Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatroOperation, IChangeDepository, IOperationRole, IMenuDetails
 
 
-    Public Sub AssignRequiredDp() Implements IDpOperation.AssignRequiredDp
+    Public Sub AssignRequiredDp() Implements IChangeDepository.AssignRequiredDp
         DpShown = New CCMDPBase.DpDetail(CCMDPBase.Depository.CDSL, GetType(FrmCDSLCompany))
         DpShown = New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL, Me)
     End Sub
 
-    Public Sub ChangeCurrentDp() Implements IDpOperation.ChangeCurrentDp
+    Public Sub ChangeCurrentDp() Implements IChangeDepository.ChangeCurrentDp
         ChangeDp()
     End Sub
 
@@ -171,20 +171,20 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
 
 #Region "ILDCCM_MEMBER"
 
-    Public Sub OnAdd() Implements IZensatroOperation.OnAdd
+    Public Sub OnAdd()
 
         dteRegistrationDate.EditValue = Today.Date
         ctxtDpId.Focus()
     End Sub
 
-    Public Sub OnEdit() Implements IZensatroOperation.OnEdit
+    Public Sub OnEdit()
 
         ' The DP id box is locked in edit mode, so that value stays as loaded.
         ctxtDpId.Enabled = False
         ctxtCompName.Focus()
     End Sub
 
-    Public Sub OnBrowse() Implements IZensatroOperation.OnBrowse
+    Public Sub OnBrowse()
         Dim loBrowse As FrmCommonBrowse
 
         Dim lcQuery As String = GetDisplayQuery()
@@ -238,7 +238,7 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
         loBrowse = Nothing
     End Sub
 
-    Public Sub OnFind() Implements IZensatroOperation.OnFind
+    Public Sub OnFind()
 
         Dim lcquery As String = GetDisplayQuery(3)
         If gcServerType = "MSSQL" Then
@@ -296,7 +296,7 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
     ''' CommonAfterOperation runs only when CommonSave returns True. A non-empty message is shown
     ''' whether or not the call succeeded.
     ''' </summary>
-    Public Sub OnDelete() Implements IZensatroOperation.OnDelete
+    Public Sub OnDelete()
 
         Dim lcRetString As String = String.Empty
         If CommonSave(lcRetString) Then
@@ -308,7 +308,7 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
         End If
 
     End Sub
-    Public Sub OnSave() Implements IZensatroOperation.OnSave
+    Public Sub OnSave()
 
         ' Yes validates and saves, and No discards through CommonAfterOperation. Any other answer
         ' leaves the form as it is.
@@ -334,11 +334,11 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
         End If
     End Sub
 
-    Public Sub OnExcel() Implements IZensatroOperation.OnExcel
+    Public Sub OnExcel()
 
     End Sub
 
-    Public Sub OnRefresh() Implements IZensatroOperation.OnRefresh
+    Public Sub OnRefresh()
 
     End Sub
 
@@ -349,7 +349,7 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
     ''' <summary>
     ''' Only view, add and edit rights are supplied to the role.
     ''' </summary>
-    Public Function GetOperationRole() As ZENSATROConstant.CCMRole Implements ZENSATROConstant.IOperationRole.GetOperationRole
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         Return New CCMRole(NSDL_COMPANY_VIEW_RIGHTS, NSDL_COMPANY_ADD_RIGHTS, NSDL_COMPANY_EDIT_RIGHTS, Me)
     End Function
 
@@ -366,36 +366,36 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
     ''' <summary>
     ''' The frm* members pass straight through to the matching On* handlers.
     ''' </summary>
-    Public Sub frmAdd() Implements zensatro.IZensatroOperation.frmAdd
+    Public Sub frmAdd() Implements IZensatroOperation.frmAdd
         OnAdd()
     End Sub
 
-    Public Sub frmBrowse() Implements zensatro.IZensatroOperation.frmBrowse
+    Public Sub frmBrowse() Implements IZensatroOperation.frmBrowse
         OnBrowse()
     End Sub
 
-    Public Sub frmDelete() Implements zensatro.IZensatroOperation.frmDelete
+    Public Sub frmDelete() Implements IZensatroOperation.frmDelete
         OnDelete()
     End Sub
 
-    Public Sub frmEdit() Implements zensatro.IZensatroOperation.frmEdit
+    Public Sub frmEdit() Implements IZensatroOperation.frmEdit
         OnEdit()
     End Sub
 
-    Public Sub frmExcel() Implements zensatro.IZensatroOperation.frmExcel
+    Public Sub frmExcel() Implements IZensatroOperation.frmExcel
         OnExcel()
     End Sub
 
-    Public Sub frmExit() Implements zensatro.IZensatroOperation.frmExit
+    Public Sub frmExit() Implements IZensatroOperation.frmExit
     End Sub
 
-    Public Sub frmFind() Implements zensatro.IZensatroOperation.frmFind
+    Public Sub frmFind() Implements IZensatroOperation.frmFind
         OnFind()
     End Sub
-    Public Sub frmRefresh() Implements zensatro.IZensatroOperation.frmRefresh
+    Public Sub frmRefresh() Implements IZensatroOperation.frmRefresh
     End Sub
 
-    Public Sub frmSave() Implements zensatro.IZensatroOperation.frmSave
+    Public Sub frmSave() Implements IZensatroOperation.frmSave
         OnSave()
     End Sub
 

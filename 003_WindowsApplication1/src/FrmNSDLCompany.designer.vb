@@ -1,7 +1,7 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class FrmNSDLCompany
     Inherits WindowsApplication1.FrmNSDLBase
-    Implements IZensatroOperation, A.IFormOperation, IOperationRole, IMenuDetails
+    Implements IZensatroOperation, IOperationRole, IMenuDetails
 
     'Required by the Component Designer
     Private components As System.ComponentModel.IContainer

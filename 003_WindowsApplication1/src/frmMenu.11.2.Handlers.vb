@@ -9,23 +9,6 @@ Imports DevExpress.Utils
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuIpandBranchMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIpandBranchMaster.ItemClick
-        Dim lcmenuname As String = "LDCtclIPBranch"
-        Dim lcformName As String = ""
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            FrmLdIpAndBranchMaster.MdiParent = Me
-            FrmLdIpAndBranchMaster.Show()
-            mnuIpandBranchMaster.Enabled = False
-        End If
-
-    End Sub
-
     Private Sub mnuIMPKRA_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIMPKRA.ItemClick
         Dim lcmenuname As String = "ImportKraResponce"
         Dim lcformName As String = ""

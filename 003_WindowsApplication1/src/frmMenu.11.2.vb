@@ -402,4 +402,21 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuIpandBranchMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIpandBranchMaster.ItemClick
+        Dim lcmenuname As String = "LDCtclIPBranch"
+        Dim lcformName As String = ""
+        Dim lcview As Boolean
+
+        lcview = CheckRole(lcmenuname, lcformName)
+        If lcview = False Then
+            Exit Sub
+        Else
+            Call MainformDisplay()
+            FrmLdIpAndBranchMaster.MdiParent = Me
+            FrmLdIpAndBranchMaster.Show()
+            mnuIpandBranchMaster.Enabled = False
+        End If
+
+    End Sub
+
 End Class

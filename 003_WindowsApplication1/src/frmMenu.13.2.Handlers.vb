@@ -172,13 +172,6 @@ Partial Public Class frmMenu
         MnuCDSLRejectioMaster.Enabled = False
     End Sub
 
-    Private Sub mnuDirectClient_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDirectClient.ItemClick
-        MainformDisplay()
-        FrmLdDirectClientMaster.MdiParent = Me
-        FrmLdDirectClientMaster.Show()
-        mnuDirectClient.Enabled = False
-    End Sub
-
     Private Sub mnuCDSLPromotersMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLPromotersMast.ItemClick
         MainformDisplay()
         Dim objCDSLPromotersDefMasters As New frmCDSLPromotersDefMasters(New DpDetail(Depository.CDSL))

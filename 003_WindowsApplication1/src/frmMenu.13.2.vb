@@ -169,4 +169,11 @@ Partial Public Class frmMenu
         mnuDerivativesMVMMargin.Enabled = False
     End Sub
 
+    Private Sub mnuDirectClient_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDirectClient.ItemClick
+        MainformDisplay()
+        FrmLdDirectClientMaster.MdiParent = Me
+        FrmLdDirectClientMaster.Show()
+        mnuDirectClient.Enabled = False
+    End Sub
+
 End Class
