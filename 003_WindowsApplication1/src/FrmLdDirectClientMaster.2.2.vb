@@ -93,8 +93,8 @@ Partial Public Class FrmLdDirectClientMaster
             If moDTDpID.Rows.Count > 0 Then
                 ' Option Compare Text at the top of the file makes this = comparison ignore case.
                 Dim laSelectNominee = From lrow In moDTDpID
-                                      Where lrow("CLIENT_DP_ID").ToString() = leDpId.EditValue
-                                      Select lrow("CLIENT_NAME")
+                                      Where lrow("DpID").ToString() = leDpId.EditValue
+                                      Select lrow("DpName")
 
                 ' With no matching DP id, cTxtDpName keeps whatever name it showed before. It is
                 ' not cleared.

@@ -1,0 +1,99 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The company masters (group A2-brokerage-company, the company half) as frmMenu opens them for the seeded user after
+' the HO login, driven through their own toolbars against the local database (db/start.sh,
+' db/124_company_masters.sql) with OtherMastersTests' steps (menu item, toolbar buttons, browse pick, message
+' answers). Each test adds and deletes its own branch and client codes. Needs an X display.
+Public Class CompanyMastersTests
+    Private Shared Function Rows(sql As String) As DataTable
+        Return OtherMastersTests.Rows(sql)
+    End Function
+
+    Private Shared Function Column(sql As String) As String()
+        Return Rows(sql).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)).Trim()).ToArray()
+    End Function
+
+    ''' <summary>Ticks the firms of that column's value in a firm grid, as the user clicks their check boxes.</summary>
+    Private Shared Sub Tick(screen As Form, gridView As String, firmColumn As String, tickColumn As String, ParamArray firms As String())
+        Dim view As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, gridView)
+        For r = 0 To view.RowCount - 1
+            If firms.Contains(CStr(view.GetRowCellValue(r, firmColumn)).Trim()) Then view.SetRowCellValue(r, tickColumn, 1D)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' CTCL IP Branch Master: Save with no branch code shows the screen's message; a branch's IP address saved for two
+    ''' firms is there for both, Browse finds it again, and Delete takes out the firm it shows.
+    ''' </summary>
+    <Fact>
+    Public Sub IpAndBranchMasterAddsFindsAndDeletesABranchsIpAddress()
+        Dim opened = OtherMastersTests.Opened("mnuIpandBranchMaster", "FrmLdIpAndBranchMaster")
+        Dim screen = opened.Screen
+        Try
+            OtherMastersTests.Click(screen, "Add")
+            Assert.Contains("Branch code can not be left blank", OtherMastersTests.Click(screen, "Save", DialogResult.OK))
+
+            OtherMastersTests.Type(screen, "CtxtBranchCode", "CB77")
+            OtherMastersTests.Type(screen, "ctxtipAddress", "10.1.1.77")
+            Tick(screen, "grvwFirmDetails", "CFIRMNUMBER", "SEL", "1", "2")
+            Dim saved = OtherMastersTests.Click(screen, "Save")
+            Assert.True(saved.Contains("Record Saved Successfully"), String.Join("|", saved))
+            Assert.Equal({"1", "2"}, Column("select cfirmnumber from tblctclgrpserver where cctclbranchcode = 'CB77' and cctclipaddress = '10.1.1.77' order by 1"))
+
+            OtherMastersTests.Type(screen, "CtxtBranchCode", "")
+            Dim found = OtherMastersTests.Click(screen, "Browse", pick:="10.1.1.77")
+            Assert.True("CB77" = CStr(OtherMastersTests.Member(screen, "CtxtBranchCode").Text), String.Join("|", found))
+
+            Dim deleted = OtherMastersTests.Click(screen, "Delete")
+            Assert.True(deleted.Contains("Record Deleted Successfully"), String.Join("|", deleted))
+            Assert.Single(Column("select cfirmnumber from tblctclgrpserver where cctclbranchcode = 'CB77'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+            Rows("delete from tblctclgrpserver where cctclbranchcode = 'CB77'")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Direct Client Master: a direct client saved for two firms is there for both; picked in the screen's list it
+    ''' shows again, its name changed and saved is stored for that firm, and Delete takes it out of that firm.
+    ''' </summary>
+    <Fact>
+    Public Sub DirectClientMasterAddsFindsModifiesAndDeletesADirectClient()
+        Dim opened = OtherMastersTests.Opened("mnuDirectClient", "FrmLdDirectClientMaster")
+        Dim screen = opened.Screen
+        Try
+            OtherMastersTests.Click(screen, "Add")
+            CType(OtherMastersTests.Member(screen, "chkCmbFirm"), DevExpress.XtraEditors.BaseEdit).EditValue = "1, 2"
+            OtherMastersTests.Type(screen, "cTxtClientCode", "DC7701")
+            OtherMastersTests.Type(screen, "cTxtClientName", "SEVENTY SEVEN")
+            OtherMastersTests.Type(screen, "cTxtDpCode", "12345678")
+            CType(OtherMastersTests.Member(screen, "leDpId"), DevExpress.XtraEditors.BaseEdit).EditValue = "IN300001"
+            CType(OtherMastersTests.Member(screen, "leMainClientCode"), DevExpress.XtraEditors.BaseEdit).EditValue = "HDFC01"
+            Dim saved = OtherMastersTests.Click(screen, "Save")
+            Assert.True(saved.Contains("Record Saved Successfully"), String.Join("|", saved))
+            Assert.Equal({"1|SEVENTY SEVEN|HDFC01|IN300001", "2|SEVENTY SEVEN|HDFC01|IN300001"},
+                         Column("select firmnumber || '|' || fibsacct || '|' || subcode || '|' || dpid from directclientsinfo where oowncode = 'DC7701' order by 1"))
+
+            Dim list As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, "grVwAllData")
+            Dim row = Enumerable.Range(0, list.RowCount).First(Function(r) CStr(list.GetRowCellValue(r, "Client Code")) = "DC7701" AndAlso CStr(list.GetRowCellValue(r, "Firm")) = "2")
+            OtherMastersTests.Doing(Sub() list.FocusedRowHandle = row)
+            Assert.Equal("SEVENTY SEVEN", CStr(OtherMastersTests.Member(screen, "cTxtClientName").Text))
+
+            OtherMastersTests.Click(screen, "Edit")
+            OtherMastersTests.Type(screen, "cTxtClientName", "SEVENTY SEVEN TRADERS")
+            Dim updated = OtherMastersTests.Click(screen, "Save")
+            Assert.True(updated.Contains("Record Updated Successfully"), String.Join("|", updated))
+            Assert.Equal({"1|SEVENTY SEVEN", "2|SEVENTY SEVEN TRADERS"}, Column("select firmnumber || '|' || fibsacct from directclientsinfo where oowncode = 'DC7701' order by 1"))
+
+            row = Enumerable.Range(0, list.RowCount).First(Function(r) CStr(list.GetRowCellValue(r, "Client Code")) = "DC7701" AndAlso CStr(list.GetRowCellValue(r, "Firm")) = "2")
+            OtherMastersTests.Doing(Sub() list.FocusedRowHandle = row)
+            Dim deleted = OtherMastersTests.Click(screen, "Delete")
+            Assert.True(deleted.Contains("Record Deleted Successfully"), String.Join("|", deleted))
+            Assert.Equal({"1"}, Column("select firmnumber from directclientsinfo where oowncode = 'DC7701'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+            Rows("delete from directclientsinfo where oowncode = 'DC7701'")
+        End Try
+    End Sub
+End Class
