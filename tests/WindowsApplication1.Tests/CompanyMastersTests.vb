@@ -24,7 +24,8 @@ Public Class CompanyMastersTests
 
     ''' <summary>
     ''' CTCL IP Branch Master: Save with no branch code shows the screen's message; a branch's IP address saved for two
-    ''' firms is there for both, Browse finds it again, and Delete takes out the firm it shows.
+    ''' firms is there for both and in the list its Excel button writes, Browse finds it again, and Delete takes out the
+    ''' firm it shows.
     ''' </summary>
     <Fact>
     Public Sub IpAndBranchMasterAddsFindsAndDeletesABranchsIpAddress()
@@ -41,6 +42,19 @@ Public Class CompanyMastersTests
             Assert.True(saved.Contains("Record Saved Successfully"), String.Join("|", saved))
             Assert.Equal({"1", "2"}, Column("select cfirmnumber from tblctclgrpserver where cctclbranchcode = 'CB77' and cctclipaddress = '10.1.1.77' order by 1"))
 
+            Dim folder = CStr(GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcLocalOutPutFolder").GetValue(Nothing))
+            IO.Directory.CreateDirectory(folder.Replace("\", "/"))
+            Dim message = OtherMastersTests.Click(screen, "Excel", DialogResult.OK).Single(Function(m) m.Contains("File Exported Successfully To : "))
+            Dim text As New Text.StringBuilder
+            Using zip = IO.Compression.ZipFile.OpenRead(message.Substring(message.IndexOf(" : ") + 3).Replace("\", "/"))
+                For Each part In zip.Entries
+                    Using reader As New IO.StreamReader(part.Open())
+                        text.Append(reader.ReadToEnd())
+                    End Using
+                Next
+            End Using
+            Assert.Contains("10.1.1.77", text.ToString())
+
             OtherMastersTests.Type(screen, "CtxtBranchCode", "")
             Dim found = OtherMastersTests.Click(screen, "Browse", pick:="10.1.1.77")
             Assert.True("CB77" = CStr(OtherMastersTests.Member(screen, "CtxtBranchCode").Text), String.Join("|", found))
@@ -52,6 +66,33 @@ Public Class CompanyMastersTests
             OtherMastersTests.Leave(opened)
             Rows("delete from tblctclgrpserver where cctclbranchcode = 'CB77'")
         End Try
+    End Sub
+
+    ''' <summary>On a Branch login the CTCL IP Branch Master saves and deletes a branch's IP address through the service's host.</summary>
+    <Fact>
+    Public Sub IpAndBranchMasterSavesAndDeletesThroughTheServiceOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuIpandBranchMaster", "FrmLdIpAndBranchMaster", branch:=True)
+                Dim screen = opened.Screen
+                OtherMastersTests.Click(screen, "Add")
+                OtherMastersTests.Type(screen, "CtxtBranchCode", "CB78")
+                OtherMastersTests.Type(screen, "ctxtipAddress", "10.1.1.78")
+                Tick(screen, "grvwFirmDetails", "CFIRMNUMBER", "SEL", "1")
+                Assert.Contains("Record Saved Successfully", OtherMastersTests.Click(screen, "Save"))
+                Assert.Equal({"1"}, Column("select cfirmnumber from tblctclgrpserver where cctclbranchcode = 'CB78' and cctclipaddress = '10.1.1.78'"))
+
+                OtherMastersTests.Click(screen, "Browse", pick:="10.1.1.78")
+                Assert.Equal("CB78", CStr(OtherMastersTests.Member(screen, "CtxtBranchCode").Text))
+                Assert.Contains("Record Deleted Successfully", OtherMastersTests.Click(screen, "Delete"))
+                Assert.Empty(Column("select cfirmnumber from tblctclgrpserver where cctclbranchcode = 'CB78'"))
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
     End Sub
 
     ''' <summary>
