@@ -169,6 +169,13 @@ Partial Public Class frmMenu
         mnuDerivativesMVMMargin.Enabled = False
     End Sub
 
+    Private Sub mnuDirectClient_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDirectClient.ItemClick
+        MainformDisplay()
+        FrmLdDirectClientMaster.MdiParent = Me
+        FrmLdDirectClientMaster.Show()
+        mnuDirectClient.Enabled = False
+    End Sub
+
     Private Sub mnuClientFeesMidification_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuClientFeesMidification.ItemClick
         ' Referring to the form by its type name uses the Visual Basic default instance, so there
         ' is one shared object per form type. Once it is closed and disposed, the next access
