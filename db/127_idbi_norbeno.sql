@@ -231,3 +231,99 @@ INSERT INTO zensatro.tblidbisourcebr (csbrcode, csbrname, cregioncode, ccitycode
 -- A team leader DST for the ICMS DST master's look-up.
 INSERT INTO zensatro.tblidbiteamleaderdst (cteamleaderdstcode, cteamleaderdstname, cbranchcode, cregioncode, ccitycode)
 VALUES ('TLS', 'SEQUEIRA', 'SBR', 'WR', 'PNJ');
+
+-- The franchisee, team leader agent and dealer masters; the dealer's look-ups read the first two.
+CREATE TABLE zensatro.tblidbifranchisee (
+  cfranchiseecode varchar(10) PRIMARY KEY,
+  cfranchiseename varchar(50) NOT NULL,
+  cbranchcode varchar(10), cregioncode varchar(10),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  ccity varchar(50), cstate varchar(50), cpin varchar(10), ccountry varchar(50),
+  cphonenumber varchar(30), cfaxnumber varchar(30), cmobilenumber varchar(30), csendsms varchar(1),
+  cemailaddress varchar(100), ccontactperson varchar(50));
+
+CREATE PROCEDURE zensatro.sp_idbifranchiseemast(OUT oresult varchar, IN iuact varchar, IN icfranchiseecode varchar,
+  IN icfranchiseename varchar, IN icbranchcode varchar, IN icregioncode varchar, IN icaddress1 varchar,
+  IN icaddress2 varchar, IN icaddress3 varchar, IN iccity varchar, IN icstate varchar, IN icpin varchar,
+  IN iccountry varchar, IN icphonenumber varchar, IN icfaxnumber varchar, IN icmobilenumber varchar,
+  IN icsendsms varchar, IN icemailaddress varchar, IN iccontactperson varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbifranchisee', 'cfranchiseecode', iuact, trim(icfranchiseecode),
+    ARRAY['cfranchiseename', 'cbranchcode', 'cregioncode', 'caddress1', 'caddress2', 'caddress3', 'ccity', 'cstate',
+          'cpin', 'ccountry', 'cphonenumber', 'cfaxnumber', 'cmobilenumber', 'csendsms', 'cemailaddress', 'ccontactperson'],
+    ARRAY[trim(icfranchiseename), trim(icbranchcode), trim(icregioncode), trim(icaddress1), trim(icaddress2),
+          trim(icaddress3), trim(iccity), trim(icstate), trim(icpin), trim(iccountry), trim(icphonenumber),
+          trim(icfaxnumber), trim(icmobilenumber), trim(icsendsms), trim(icemailaddress), trim(iccontactperson)]);
+END $$;
+
+CREATE TABLE zensatro.tblidbiteamleaderagent (
+  cteamleaderagentcode varchar(10) PRIMARY KEY,
+  cteamleaderagentname varchar(50) NOT NULL,
+  cbranchcode varchar(10), cregioncode varchar(10), ccitycode varchar(5),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  ccity varchar(50), cstate varchar(50), cpin varchar(10), ccountry varchar(50),
+  cphonenumber varchar(30), cfaxnumber varchar(30), cmobilenumber varchar(30), csendsms varchar(1),
+  cemailaddress varchar(100), ccontactperson varchar(50), cagentcatg varchar(10), cpan varchar(10),
+  cbankname varchar(50), cbankbranchname varchar(50), cbankaccountno varchar(30), cbankmicrcode varchar(15),
+  cemployee varchar(1));
+
+CREATE PROCEDURE zensatro.sp_idbiteamleaderagentmast(OUT oresult varchar, IN iuact varchar, IN icteamleaderagentcode varchar,
+  IN icteamleaderagentname varchar, IN icbranchcode varchar, IN icregioncode varchar, IN icaddress1 varchar,
+  IN icaddress2 varchar, IN icaddress3 varchar, IN iccity varchar, IN icstate varchar, IN icpin varchar,
+  IN iccountry varchar, IN icphonenumber varchar, IN icfaxnumber varchar, IN icmobilenumber varchar,
+  IN icsendsms varchar, IN icemailaddress varchar, IN iccontactperson varchar, IN iccitycode varchar,
+  IN icagentcatg varchar, IN icpan varchar, IN icbankname varchar, IN icbankbranchname varchar,
+  IN icbankaccountno varchar, IN icbankmicrcode varchar, IN icemployee varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbiteamleaderagent', 'cteamleaderagentcode', iuact, trim(icteamleaderagentcode),
+    ARRAY['cteamleaderagentname', 'cbranchcode', 'cregioncode', 'caddress1', 'caddress2', 'caddress3', 'ccity', 'cstate',
+          'cpin', 'ccountry', 'cphonenumber', 'cfaxnumber', 'cmobilenumber', 'csendsms', 'cemailaddress',
+          'ccontactperson', 'ccitycode', 'cagentcatg', 'cpan', 'cbankname', 'cbankbranchname', 'cbankaccountno',
+          'cbankmicrcode', 'cemployee'],
+    ARRAY[trim(icteamleaderagentname), trim(icbranchcode), trim(icregioncode), trim(icaddress1), trim(icaddress2),
+          trim(icaddress3), trim(iccity), trim(icstate), trim(icpin), trim(iccountry), trim(icphonenumber),
+          trim(icfaxnumber), trim(icmobilenumber), trim(icsendsms), trim(icemailaddress), trim(iccontactperson),
+          trim(iccitycode), trim(icagentcatg), trim(icpan), trim(icbankname), trim(icbankbranchname),
+          trim(icbankaccountno), trim(icbankmicrcode), trim(icemployee)]);
+END $$;
+
+CREATE TABLE zensatro.tblidbidealer (
+  cdealercode varchar(10) PRIMARY KEY,
+  cdealername varchar(50) NOT NULL,
+  cbranchcode varchar(10), cregioncode varchar(10), cterminalid varchar(10), cfranchiseeid varchar(10),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  ccity varchar(50), cstate varchar(50), cpin varchar(10), ccountry varchar(50),
+  cphonenumber varchar(30), cfaxnumber varchar(30), cmobilenumber varchar(30), csendsms varchar(1),
+  cemailaddress varchar(100), ccontactperson varchar(50), cagentcatg varchar(10), cpan varchar(10),
+  cbankname varchar(50), cbankbranchname varchar(50), cbankaccountno varchar(30), cbankmicrcode varchar(15),
+  cemployee varchar(1));
+
+-- The dealer screen names its city argument iiccity.
+CREATE PROCEDURE zensatro.sp_idbidealermast(OUT oresult varchar, IN iuact varchar, IN icdealercode varchar,
+  IN icdealername varchar, IN icbranchcode varchar, IN icregioncode varchar, IN icterminalid varchar,
+  IN icfranchiseeid varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iiccity varchar,
+  IN icstate varchar, IN icpin varchar, IN iccountry varchar, IN icphonenumber varchar, IN icfaxnumber varchar,
+  IN icmobilenumber varchar, IN icsendsms varchar, IN icemailaddress varchar, IN iccontactperson varchar,
+  IN icagentcatg varchar, IN icpan varchar, IN icbankname varchar, IN icbankbranchname varchar,
+  IN icbankaccountno varchar, IN icbankmicrcode varchar, IN icemployee varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbidealer', 'cdealercode', iuact, trim(icdealercode),
+    ARRAY['cdealername', 'cbranchcode', 'cregioncode', 'cterminalid', 'cfranchiseeid', 'caddress1', 'caddress2',
+          'caddress3', 'ccity', 'cstate', 'cpin', 'ccountry', 'cphonenumber', 'cfaxnumber', 'cmobilenumber', 'csendsms',
+          'cemailaddress', 'ccontactperson', 'cagentcatg', 'cpan', 'cbankname', 'cbankbranchname', 'cbankaccountno',
+          'cbankmicrcode', 'cemployee'],
+    ARRAY[trim(icdealername), trim(icbranchcode), trim(icregioncode), trim(icterminalid), trim(icfranchiseeid),
+          trim(icaddress1), trim(icaddress2), trim(icaddress3), trim(iiccity), trim(icstate), trim(icpin),
+          trim(iccountry), trim(icphonenumber), trim(icfaxnumber), trim(icmobilenumber), trim(icsendsms),
+          trim(icemailaddress), trim(iccontactperson), trim(icagentcatg), trim(icpan), trim(icbankname),
+          trim(icbankbranchname), trim(icbankaccountno), trim(icbankmicrcode), trim(icemployee)]);
+END $$;
+
+-- A franchisee and a team leader agent for the dealer master's look-ups.
+INSERT INTO zensatro.tblidbifranchisee (cfranchiseecode, cfranchiseename, cbranchcode, cregioncode)
+VALUES ('FRS', 'SARDESAI', 'SBR', 'WR');
+INSERT INTO zensatro.tblidbiteamleaderagent (cteamleaderagentcode, cteamleaderagentname, cbranchcode, cregioncode, ccitycode)
+VALUES ('TLA', 'ALMEIDA', 'SBR', 'WR', 'PNJ');

@@ -94,13 +94,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoAgent.Enabled = False
     End Sub
 
-    Private Sub mnuNorbenoDealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDealer.ItemClick
-        MainformDisplay()
-        frmidbidealermast.MdiParent = Me
-        frmidbidealermast.Show()
-        Me.mnuNorbenoDealer.Enabled = False
-    End Sub
-
 
     Private Sub mnuBank_ItemClick(ByVal sender As System.Object,
                                   ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBank.ItemClick

@@ -406,6 +406,13 @@ Partial Public Class frmMenu
         Me.mnuNorbenoICMSDst.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoDealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDealer.ItemClick
+        MainformDisplay()
+        frmidbidealermast.MdiParent = Me
+        frmidbidealermast.Show()
+        Me.mnuNorbenoDealer.Enabled = False
+    End Sub
+
 
     Private Sub mnucompparameter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucompparameter.ItemClick
         ' This mirrors mnCompany_ItemClick: the same group of items is disabled, with the
