@@ -38,3 +38,176 @@ Partial Public Class frmidbidealermast
         LD_FillLookUpCombo(leStateMast, mStrQuery, gcUserId, gcUserPass, gcDatastring(0), Nothing)
     End Sub
 End Class
+
+Partial Public Class frmidbiteamleaderagentmast
+    ''' <summary>
+    ''' Loads one team leader agent by code into the form, with the names of its region, city, branch and agent
+    ''' category from their masters. When no row matches, the controls keep what they showed.
+    ''' </summary>
+    Private Sub DisplayRecords(ByVal Lcstr As String)
+        Dim lcQuery As String = ""
+        Dim lcErrStr As String = ""
+        Dim loDt As DataTable
+        Try
+            If Lcstr = Nothing Then Exit Sub
+            lcQuery &= " Select tblidbiteamleaderagent.cTeamleaderagentcode as cTeamleaderagentcode, tblidbiteamleaderagent.cTeamleaderagentname as cTeamleaderagentname, "
+            lcQuery &= " tblidbiteamleaderagent.cRegioncode as CREGIONCODE, tblidbiregion.cRegionname as CREGIONNAME, "
+            lcQuery &= " tblidbiteamleaderagent.cCitycode as CCITYCODE, tblidbicity.cCityname as CCITYNAME, "
+            lcQuery &= " tblidbiteamleaderagent.cBranchcode as CSBRCODE, tblidbisourcebr.cSbrname as CSBRNAME, "
+            lcQuery &= " tblidbiteamleaderagent.cAgentcatg as CAGENTCATGCODE, tblidbiagentcatg.cAgentcatgname as CAGENTCATGNAME, "
+            lcQuery &= " tblidbiteamleaderagent.cPan, tblidbiteamleaderagent.cAddress1, tblidbiteamleaderagent.cAddress2, tblidbiteamleaderagent.cAddress3, "
+            lcQuery &= " tblidbiteamleaderagent.cCity, tblidbiteamleaderagent.cPin, tblidbiteamleaderagent.cState, tblidbiteamleaderagent.cCountry, "
+            lcQuery &= " tblidbiteamleaderagent.cPhonenumber, tblidbiteamleaderagent.cFaxnumber, tblidbiteamleaderagent.cMobilenumber, tblidbiteamleaderagent.cSendsms, "
+            lcQuery &= " tblidbiteamleaderagent.cEmailaddress, tblidbiteamleaderagent.cContactperson, tblidbiteamleaderagent.cBankname, tblidbiteamleaderagent.cBankbranchname, "
+            lcQuery &= " tblidbiteamleaderagent.cBankaccountno, tblidbiteamleaderagent.cBankmicrcode, tblidbiteamleaderagent.cEmployee "
+            lcQuery &= " From tblidbiteamleaderagent tblidbiteamleaderagent, tblidbiregion tblidbiregion, tblidbicity tblidbicity, "
+            lcQuery &= " tblidbisourcebr tblidbisourcebr, tblidbiagentcatg tblidbiagentcatg "
+            lcQuery &= " Where tblidbiteamleaderagent.cRegioncode = tblidbiregion.cRegioncode(+) and tblidbiteamleaderagent.cCitycode = tblidbicity.cCitycode(+) "
+            lcQuery &= " and tblidbiteamleaderagent.cBranchcode = tblidbisourcebr.cSbrcode(+) and tblidbiteamleaderagent.cAgentcatg = tblidbiagentcatg.cAgentcatgcode(+) "
+            ' The program's data call takes no bind values (HO and Branch alike): the code's quotes are doubled.
+            lcQuery &= " and tblidbiteamleaderagent.cTeamleaderagentcode = '" & Lcstr.Trim.Replace("'", "''") & "' "
+            loDt = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
+            If lcErrStr.Trim.Substring(0, 2) <> "99" Then XtraMessageBox.Show(lcErrStr.Substring(2).Trim(), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            If loDt.Rows.Count = 0 Then Exit Sub
+            ctxtTeamleaderagentcode.Text = Trim(loDt(0).Item("cTeamleaderagentcode").ToString)
+            ctxtTeamleaderagentname.Text = Trim(loDt(0).Item("cTeamleaderagentname").ToString)
+            leRegionCode.Text = loDt(0).Item("CREGIONCODE").ToString
+            ctxtNORBENORegionName.Text = Trim(loDt(0).Item("CREGIONNAME").ToString)
+            leCityCode.Text = loDt(0).Item("CCITYCODE").ToString
+            ctxtNORBENOCityName.Text = Trim(loDt(0).Item("CCITYNAME").ToString)
+            leBranchCode.Text = loDt(0).Item("CSBRCODE").ToString
+            ctxtNORBENOBranchName.Text = Trim(loDt(0).Item("CSBRNAME").ToString)
+            leAgentCode.Text = loDt(0).Item("CAGENTCATGCODE").ToString
+            ctxtNORBENOAgentname.Text = Trim(loDt(0).Item("CAGENTCATGNAME").ToString)
+            ctxtPanNumber.Text = Trim(loDt(0).Item("cPan").ToString)
+            ctxtAddress1.Text = Trim(loDt(0).Item("cAddress1").ToString)
+            ctxtAddress2.Text = Trim(loDt(0).Item("cAddress2").ToString)
+            ctxtAddress3.Text = Trim(loDt(0).Item("cAddress3").ToString)
+            leCityMast.Text = Trim(loDt(0).Item("cCity").ToString)
+            ctxtPinCode.Text = Trim(loDt(0).Item("cPin").ToString)
+            leStateMast.Text = Trim(loDt(0).Item("cState").ToString)
+            ctxtCountry.Text = Trim(loDt(0).Item("cCountry").ToString)
+            ctxtPhonenumber.Text = Trim(loDt(0).Item("cPhonenumber").ToString)
+            ctxtFaxnumber.Text = Trim(loDt(0).Item("cFaxnumber").ToString)
+            ctxtMobileNumber.Text = Trim(loDt(0).Item("cMobilenumber").ToString)
+            chkSendSMS.Checked = Trim(loDt(0).Item("cSendsms").ToString) = "Y"
+            ctxtEmailID.Text = Trim(loDt(0).Item("cEmailaddress").ToString)
+            ctxtContactPerson.Text = Trim(loDt(0).Item("cContactperson").ToString)
+            ctxtBankName.Text = Trim(loDt(0).Item("cBankname").ToString)
+            ctxtBranchName.Text = Trim(loDt(0).Item("cBankbranchname").ToString)
+            ctxtAccountNumber.Text = Trim(loDt(0).Item("cBankaccountno").ToString)
+            ctxtMICRCode.Text = Trim(loDt(0).Item("cBankmicrcode").ToString)
+            chkEmployee.Checked = Trim(loDt(0).Item("cEmployee").ToString) = "Y"
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Raises the toolbar item's event by the item's name, as the screen's handlers take them.</summary>
+    Private Sub BarManager_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brMainMenu.ItemClick
+        Try
+            Select Case e.Item.Name
+                Case "Add" : RaiseEvent frmAdd()
+                Case "Edit" : RaiseEvent frmEdit()
+                Case "Save" : RaiseEvent frmSave()
+                Case "Refresh" : RaiseEvent frmRefresh()
+                Case "Delete" : RaiseEvent frmDelete()
+                Case "Browse" : RaiseEvent frmBrowse()
+                Case "Find" : RaiseEvent frmFind()
+                Case "Exit" : RaiseEvent frmExit()
+                Case "Excel" : RaiseEvent frmExcel()
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Clears the form for a new team leader agent ("I"); Refresh, Exit and the navigator rest meanwhile.</summary>
+    Private Sub frmidbiteamleaderagentmast_frmAdd() Handles Me.frmAdd
+        moLdcommFunc.LD_ClearControls(Me)
+        mCucat = "I"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        DNFillDisplay.Enabled = False
+        ctxtTeamleaderagentcode.Focus()
+    End Sub
+
+    ''' <summary>Opens the browse list of team leader agents and shows the one picked.</summary>
+    Private Sub frmidbiteamleaderagentmast_frmBrowse() Handles Me.frmBrowse
+        Dim loBrowse As New FrmCommonBrowse
+        Dim lcQuery As String = ""
+        lcQuery &= " Select tblidbiteamleaderagent.cTeamleaderagentcode as ""TeamLeader Agent Code"", tblidbiteamleaderagent.cTeamleaderagentname as ""TeamLeader Agent Name"", "
+        lcQuery &= " tblidbiteamleaderagent.cRegioncode as ""Region Code"", tblidbiteamleaderagent.cCitycode as ""City Code"", "
+        lcQuery &= " tblidbiteamleaderagent.cBranchcode as ""Branch Code"", tblidbiteamleaderagent.cAgentcatg as ""Agent Category"", "
+        lcQuery &= " tblidbiteamleaderagent.cPan as ""PAN"", tblidbiteamleaderagent.cCity as ""City"", tblidbiteamleaderagent.cState as ""State"" "
+        lcQuery &= " From tblidbiteamleaderagent tblidbiteamleaderagent Order by tblidbiteamleaderagent.cTeamleaderagentcode "
+        With loBrowse
+            .pcBrowFormCap = "Browse : NORBENO Team Leader Agent Master Details"
+            .pcColWidth = "100,200,100,100,100,100,100,150,150"
+            .pcBrowQuery = lcQuery
+            .pcBrowseInputString = "cTeamleaderagentcode"
+            .ShowDialog(Me)
+            If .pcBrowRetString = String.Empty Then Exit Sub
+            DisplayRecords(.pcBrowRetString)
+            DNFillDisplay.Position = .pnNetPosition
+        End With
+    End Sub
+
+    ''' <summary>After a Yes, deletes the team leader agent shown ("D") through the procedure its Save calls.</summary>
+    Private Sub frmidbiteamleaderagentmast_frmDelete() Handles Me.frmDelete
+        If moDataTable.Rows.Count = 0 Then
+            XtraMessageBox.Show("No TeamLeader Agent Master Details Exist", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        If XtraMessageBox.Show("Do You Want To Delete", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        mCucat = "D"
+        Dim laValues As New ArrayList From {"oresult¥O¥C¥", "iuact¥I¥C¥" & mCucat, "icteamleaderagentcode¥I¥C¥" & ctxtTeamleaderagentcode.Text.Trim}
+        For Each lcName In {"icteamleaderagentname", "icbranchcode", "icregioncode", "icaddress1", "icaddress2", "icaddress3", "iccity", "icstate", "icpin", "iccountry",
+                            "icphonenumber", "icfaxnumber", "icmobilenumber", "icsendsms", "icemailaddress", "iccontactperson", "iccitycode", "icagentcatg", "icpan",
+                            "icbankname", "icbankbranchname", "icbankaccountno", "icbankmicrcode", "icemployee"}
+            laValues.Add(lcName & "¥I¥C¥")
+        Next
+        Dim lcReturn As String = LD_ExecProcedure("ZENSATRO.SP_IDBITEAMLEADERAGENTMAST", laValues, gcUserId, gcUserPass, gcDataString(0), 1)
+        If lcReturn.Substring(0, 2) <> "99" Then
+            XtraMessageBox.Show(Split(lcReturn, "~")(0).Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        FillDNFillDisplay()
+        XtraMessageBox.Show("TeamLeader Agent Master Details Deleted Successfully", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
+        moLdcommFunc.LD_ClearControls(Me)
+        moLdcommFunc.LD_EnableChange(Me, False)
+        If moDataTable.Rows.Count > 0 Then
+            DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
+            DNFillDisplay.Enabled = True
+        End If
+    End Sub
+
+    ''' <summary>Opens the team leader agent shown for change ("U"); its code stays locked.</summary>
+    Private Sub frmidbiteamleaderagentmast_frmEdit() Handles Me.frmEdit
+        If moDataTable.Rows.Count = 0 Then
+            XtraMessageBox.Show("No TeamLeader Agent Master Details Exist", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        mCucat = "U"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Edit")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        ctxtTeamleaderagentcode.Enabled = False
+        DNFillDisplay.Enabled = False
+        ctxtTeamleaderagentname.Focus()
+    End Sub
+
+    ''' <summary>After a Yes, closes the screen and gives its menu item back.</summary>
+    Private Sub frmidbiteamleaderagentmast_frmExit() Handles Me.frmExit
+        If XtraMessageBox.Show("Do You Want To Exit", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        IsExiting = True
+        frmMenu.mnuNorbenoTeamLeaderAgent.Enabled = True
+        Me.Close()
+    End Sub
+End Class

@@ -80,13 +80,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoFranchisee.Enabled = False
     End Sub
 
-    Private Sub mnuNorbenoTeamLeaderAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamLeaderAgent.ItemClick
-        MainformDisplay()
-        frmidbiteamleaderagentmast.MdiParent = Me
-        frmidbiteamleaderagentmast.Show()
-        Me.mnuNorbenoTeamLeaderAgent.Enabled = False
-    End Sub
-
     Private Sub mnuNorbenoAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoAgent.ItemClick
         MainformDisplay()
         frmidbiagentmast.MdiParent = Me

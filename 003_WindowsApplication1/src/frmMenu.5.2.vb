@@ -406,6 +406,13 @@ Partial Public Class frmMenu
         Me.mnuNorbenoICMSDst.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoTeamLeaderAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamLeaderAgent.ItemClick
+        MainformDisplay()
+        frmidbiteamleaderagentmast.MdiParent = Me
+        frmidbiteamleaderagentmast.Show()
+        Me.mnuNorbenoTeamLeaderAgent.Enabled = False
+    End Sub
+
     Private Sub mnuNorbenoDealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDealer.ItemClick
         MainformDisplay()
         frmidbidealermast.MdiParent = Me

@@ -20,18 +20,18 @@ Partial Public Class frmidbiteamleaderagentmast
 
     Private mCucat As String
     ''' <summary>
-    ''' Handlers for these actions are attached by the hosting code. A RaiseEvent with no subscriber
-    ''' does nothing, so a form opened without a host silently ignores the action.
+    ''' One event per toolbar action: the form's own toolbar raises them and its own handlers take them, so they
+    ''' are as private as their delegate types.
     ''' </summary>
-    Public Event frmAdd As frmAddEventHandler
-    Public Event frmEdit As frmEditEventHandler
-    Public Event frmDelete As frmDeleteEventHandler
-    Public Event frmRefresh As frmRefreshEventHandler
-    Public Event frmSave As frmSaveEventHandler
-    Public Event frmBrowse As frmBrowseEventHandler
-    Public Event frmFind As frmFindEventHandler
-    Public Event frmExcel As frmExcelEventHandler
-    Public Event frmExit As frmExitEventHandler
+    Private Event frmAdd As frmAddEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmFind As frmFindEventHandler
+    Private Event frmExcel As frmExcelEventHandler
+    Private Event frmExit As frmExitEventHandler
     ''' <summary>
     ''' A Boolean field starts False. It is True only after code sets it.
     ''' </summary>

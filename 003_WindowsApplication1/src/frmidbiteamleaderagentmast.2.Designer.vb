@@ -1,6 +1,29 @@
 Partial Class frmidbiteamleaderagentmast
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents lblAccountNumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblBankName As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtAccountNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtBankName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtMICRCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblMICRCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkEmployee As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
+    Friend WithEvents chkSendSMS As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblEmailId As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtEmailID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblMobileNumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtMobileNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblFaxNumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblContactPerson As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblPhonenumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtContactPerson As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtFaxnumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtPhonenumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leCityMast As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leStateMast As DevExpress.XtraEditors.LookUpEdit
+
     Friend WithEvents GrpAddressDetails As DevExpress.XtraEditors.GroupControl
     Friend WithEvents lblPincode As DevExpress.XtraEditors.LabelControl
     Friend WithEvents lblCountry As DevExpress.XtraEditors.LabelControl

@@ -107,7 +107,7 @@ Partial Public Class frmidbiteamleaderagentmast
             ' Saving is hidden here before the procedure runs, so no wait form shows during the
             ' database call.
             WaitForm.Instance("Loading...") = False
-            lcReturn = LD_ExecProcedure("ZENSATRO.SP_IDBITEAMLEADERAGENTMAST", laValues, generalmodule.gcUserId, generalmodule.gcUserPass, gcDataString(0))
+            lcReturn = LD_ExecProcedure("ZENSATRO.SP_IDBITEAMLEADERAGENTMAST", laValues, generalmodule.gcUserId, generalmodule.gcUserPass, gcDataString(0), 1)
             laReturn = Split(lcReturn, "~")
             ' The first two characters are a status code. "99" means success, and the message text
             ' starts at index 2. On failure only the text before the first "~" is shown.
