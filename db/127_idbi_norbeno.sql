@@ -327,3 +327,28 @@ INSERT INTO zensatro.tblidbifranchisee (cfranchiseecode, cfranchiseename, cbranc
 VALUES ('FRS', 'SARDESAI', 'SBR', 'WR');
 INSERT INTO zensatro.tblidbiteamleaderagent (cteamleaderagentcode, cteamleaderagentname, cbranchcode, cregioncode, ccitycode)
 VALUES ('TLA', 'ALMEIDA', 'SBR', 'WR', 'PNJ');
+
+CREATE TABLE zensatro.tblidbidsa (
+  cdsacode varchar(10) PRIMARY KEY,
+  cdsaname varchar(50) NOT NULL,
+  cbranchcode varchar(10), cregioncode varchar(10),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  ccity varchar(50), cstate varchar(50), cpin varchar(10), ccountry varchar(50),
+  cphonenumber varchar(30), cfaxnumber varchar(30), cmobilenumber varchar(30), csendsms varchar(1),
+  cemailaddress varchar(100), ccontactperson varchar(50));
+
+-- The DSA screen names its e-mail argument iicemailaddress.
+CREATE PROCEDURE zensatro.sp_idbidsa(OUT oresult varchar, IN iuact varchar, IN icdsacode varchar, IN icdsaname varchar,
+  IN icbranchcode varchar, IN icregioncode varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar,
+  IN iccity varchar, IN icstate varchar, IN icpin varchar, IN iccountry varchar, IN icphonenumber varchar,
+  IN icfaxnumber varchar, IN icmobilenumber varchar, IN icsendsms varchar, IN iicemailaddress varchar,
+  IN iccontactperson varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbidsa', 'cdsacode', iuact, trim(icdsacode),
+    ARRAY['cdsaname', 'cbranchcode', 'cregioncode', 'caddress1', 'caddress2', 'caddress3', 'ccity', 'cstate', 'cpin',
+          'ccountry', 'cphonenumber', 'cfaxnumber', 'cmobilenumber', 'csendsms', 'cemailaddress', 'ccontactperson'],
+    ARRAY[trim(icdsaname), trim(icbranchcode), trim(icregioncode), trim(icaddress1), trim(icaddress2), trim(icaddress3),
+          trim(iccity), trim(icstate), trim(icpin), trim(iccountry), trim(icphonenumber), trim(icfaxnumber),
+          trim(icmobilenumber), trim(icsendsms), trim(iicemailaddress), trim(iccontactperson)]);
+END $$;

@@ -211,3 +211,176 @@ Partial Public Class frmidbiteamleaderagentmast
         Me.Close()
     End Sub
 End Class
+
+Partial Public Class frmidbidsamast
+    ''' <summary>
+    ''' Builds the screen and joins its handlers, which its pieces write without Handles clauses, to their events:
+    ''' the toolbar's, the navigator's, the help key of each field and the checks as the user leaves a field.
+    ''' </summary>
+    Public Sub New()
+        WaitForm.Instance("Loading...", Me) = True
+        InitializeComponent()
+        moLDToolBar = New LDToolBar
+        moDataTable = New DataTable
+        moLdcommFunc = New LDcommonFunctions
+        AddHandler frmDelete, AddressOf frmidbidsamast_frmDelete
+        AddHandler frmEdit, AddressOf frmidbidsamast_frmEdit
+        AddHandler frmExit, AddressOf frmidbidsamast_frmExit
+        AddHandler frmRefresh, AddressOf frmidbidsamast_frmRefresh
+        AddHandler frmSave, AddressOf frmidbidsamast_frmSave
+        AddHandler frmFind, AddressOf frmidbidsamast_frmFind
+        AddHandler frmExcel, AddressOf frmidbidsamast_frmExcel
+        AddHandler DNFillDisplay.ButtonClick, AddressOf DNFillDisplay_ButtonClick
+        For Each loControl As Control In {ctxtDSACode, ctxtDSAName, leRegionCode, leBranchCode, ctxtAddress1, ctxtAddress2, ctxtAddress3, leCityMast, ctxtPinCode,
+                                         leStateMast, ctxtCountry, ctxtPhonenumber, ctxtFaxnumber, ctxtMobileNumber, chkSendSMS, ctxtEmailID, ctxtContactPerson}
+            AddHandler loControl.KeyDown, AddressOf ctxtDSACode_KeyDown
+        Next
+        AddHandler ctxtDSACode.Leave, AddressOf ntxtOccupationCode_Leave
+        AddHandler ctxtDSAName.Leave, AddressOf ctxtDSAName_Leave
+        AddHandler leRegionCode.LostFocus, AddressOf leRegionCode_LostFocus
+        AddHandler leRegionCode.Leave, AddressOf leRegionCode_Leave
+        AddHandler leBranchCode.LostFocus, AddressOf leBranchCode_LostFocus
+        AddHandler leBranchCode.Leave, AddressOf ctxtOccupationName_Leave
+        AddHandler ctxtPinCode.Leave, AddressOf ctxtPinCode_Leave
+        AddHandler SizeChanged, AddressOf frmidbidsamast_SizeChanged
+        AddHandler KeyDown, AddressOf frmidbidsamast_KeyDown
+    End Sub
+
+    Private Sub frmidbidsamast_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not IsExiting Then e.Cancel = True
+    End Sub
+
+    ''' <summary>Builds the toolbar, fills the navigator and the look-ups and shows the first DSA, read-only.</summary>
+    Private Sub frmidbidsamast_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        moLdcommFunc.LD_DisableCloseButton(Me.Handle)
+        leRegionCode.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        leBranchCode.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        leCityMast.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        leStateMast.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        Me.Top = 0
+        Me.Left = 0
+        Try
+            moLDToolBar.LD_ToolBar(Me, brMainMenu, Bar1, New ArrayList From {"&Add$0", "&Edit$1", "&Delete$2", "&Save$3", "Ex&cel$4", "Sear&ch$5", "&Browse$6", "E&xit$7"})
+            FillDNFillDisplay()
+            FillComboBox()
+            If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0)(0).ToString)
+            moLdcommFunc.LD_EnableChange(Me, False)
+            For Each loItem As Object In brMainMenu.Items
+                loItem.enabled = loItem.name <> "Save"
+            Next
+            WaitForm.Instance("Loading...") = False
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    Private Sub FillDNFillDisplay()
+        Try
+            Dim lcErr As String = ""
+            moDataTable = LD_DataTable(" Select tblidbiDSA.cDsacode as cDsacode From tblidbiDSA tblidbiDSA Order by tblidbiDSA.cDsacode ", gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then
+                XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                Exit Sub
+            End If
+            If moDataTable.Rows.Count > 0 Then DNFillDisplay.DataSource = moDataTable.DefaultView
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Loads one DSA by code, with its region's and branch's names; no match leaves the form as it was.</summary>
+    Private Sub DisplayRecords(ByVal Lcstr As String)
+        Try
+            Dim lcErr As String = ""
+            Dim lcQuery As String = ""
+            If Lcstr = Nothing Then Exit Sub
+            lcQuery &= " Select tblidbiDSA.cDsacode as cDsacode, tblidbiDSA.cDsaname as cDsaname, tblidbiDSA.cRegioncode as CREGIONCODE, "
+            lcQuery &= " tblidbiregion.cRegionname as CREGIONNAME, tblidbiDSA.cBranchcode as CSBRCODE, tblidbisourcebr.cSbrname as CSBRNAME, "
+            lcQuery &= " tblidbiDSA.cAddress1 as cAddress1, tblidbiDSA.cAddress2 as cAddress2, tblidbiDSA.cAddress3 as cAddress3, tblidbiDSA.cCity as cCity, "
+            lcQuery &= " tblidbiDSA.cState as cState, tblidbiDSA.cPin as cPin, tblidbiDSA.cCountry as cCountry, tblidbiDSA.cPhonenumber as cPhonenumber, "
+            lcQuery &= " tblidbiDSA.cFaxnumber as cFaxnumber, tblidbiDSA.cMobilenumber as cMobilenumber, tblidbiDSA.cSendsms as cSendsms, "
+            lcQuery &= " tblidbiDSA.cEmailaddress as cEmailaddress, tblidbiDSA.cContactperson as cContactperson "
+            lcQuery &= " From tblidbiDSA tblidbiDSA, tblidbiregion tblidbiregion, tblidbisourcebr tblidbisourcebr "
+            lcQuery &= " Where tblidbiDSA.cRegioncode = tblidbiregion.cRegioncode(+) and tblidbiDSA.cBranchcode = tblidbisourcebr.cSbrcode(+) "
+            ' The program's data call takes no bind values (HO and Branch alike): the code's quotes are doubled.
+            lcQuery &= " and tblidbiDSA.cDsacode = '" & Lcstr.Trim.Replace("'", "''") & "' "
+            Dim dt As DataTable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            If dt.Rows.Count = 0 Then Exit Sub
+            ctxtDSACode.Text = Trim(dt(0).Item("cDsacode").ToString)
+            ctxtDSAName.Text = Trim(dt(0).Item("cDsaname").ToString)
+            leRegionCode.Text = Trim(dt(0).Item("CREGIONCODE").ToString)
+            ctxtRegionName.Text = Trim(dt(0).Item("CREGIONNAME").ToString)
+            leBranchCode.Text = Trim(dt(0).Item("CSBRCODE").ToString)
+            ctxtBranchName.Text = Trim(dt(0).Item("CSBRNAME").ToString)
+            ctxtAddress1.Text = Trim(dt(0).Item("cAddress1").ToString)
+            ctxtAddress2.Text = Trim(dt(0).Item("cAddress2").ToString)
+            ctxtAddress3.Text = Trim(dt(0).Item("cAddress3").ToString)
+            leCityMast.Text = Trim(dt(0).Item("cCity").ToString)
+            ctxtPinCode.Text = Trim(dt(0).Item("cPin").ToString)
+            leStateMast.Text = Trim(dt(0).Item("cState").ToString)
+            ctxtCountry.Text = Trim(dt(0).Item("cCountry").ToString)
+            ctxtPhonenumber.Text = Trim(dt(0).Item("cPhonenumber").ToString)
+            ctxtFaxnumber.Text = Trim(dt(0).Item("cFaxnumber").ToString)
+            ctxtMobileNumber.Text = Trim(dt(0).Item("cMobilenumber").ToString)
+            chkSendSMS.Checked = Trim(dt(0).Item("cSendsms").ToString) = "Y"
+            ctxtEmailID.Text = Trim(dt(0).Item("cEmailaddress").ToString)
+            ctxtContactPerson.Text = Trim(dt(0).Item("cContactperson").ToString)
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Raises the toolbar item's event by the item's name.</summary>
+    Private Sub BarManager_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brMainMenu.ItemClick
+        Try
+            Select Case e.Item.Name
+                Case "Add" : RaiseEvent frmAdd()
+                Case "Edit" : RaiseEvent frmEdit()
+                Case "Save" : RaiseEvent frmSave()
+                Case "Refresh" : RaiseEvent frmRefresh()
+                Case "Delete" : RaiseEvent frmDelete()
+                Case "Browse" : RaiseEvent frmBrowse()
+                Case "Find" : RaiseEvent frmFind()
+                Case "Exit" : RaiseEvent frmExit()
+                Case "Excel" : RaiseEvent frmExcel()
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Clears the form for a new DSA ("I"); Refresh, Exit and the navigator rest meanwhile.</summary>
+    Private Sub frmidbidsamast_frmAdd() Handles Me.frmAdd
+        moLdcommFunc.LD_ClearControls(Me)
+        mCucat = "I"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        DNFillDisplay.Enabled = False
+        ctxtRegionName.Enabled = False
+        ctxtBranchName.Enabled = False
+        ctxtDSACode.Focus()
+    End Sub
+
+    ''' <summary>Opens the browse list of DSAs and shows the one picked.</summary>
+    Private Sub frmidbidsamast_frmBrowse() Handles Me.frmBrowse
+        Dim loBrowse As New FrmCommonBrowse
+        Dim lcQuery As String = ""
+        lcQuery &= " Select tblidbiDSA.cDsacode as ""DSA Code"", tblidbiDSA.cDsaname as ""DSA Name"", tblidbiDSA.cRegioncode as ""Region Code"", "
+        lcQuery &= " tblidbiDSA.cBranchcode as ""Branch Code"", tblidbiDSA.cCity as ""City"", tblidbiDSA.cState as ""State"", tblidbiDSA.cPin as ""PinCode"" "
+        lcQuery &= " From tblidbiDSA tblidbiDSA Order by tblidbiDSA.cDsacode "
+        With loBrowse
+            .pcBrowFormCap = "Browse : NORBENO-DSA Master Details"
+            .pcColWidth = "100,200,100,100,150,150,100"
+            .pcBrowQuery = lcQuery
+            .pcBrowseInputString = "cDsacode"
+            .ShowDialog(Me)
+            If .pcBrowRetString = String.Empty Then Exit Sub
+            DisplayRecords(.pcBrowRetString)
+            DNFillDisplay.Position = .pnNetPosition
+        End With
+    End Sub
+End Class

@@ -25,13 +25,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoRegion.Enabled = False
     End Sub
 
-    Private Sub mnuNorbenoDSA_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDSA.ItemClick
-        MainformDisplay()
-        frmidbidsamast.MdiParent = Me
-        frmidbidsamast.Show()
-        Me.mnuNorbenoDSA.Enabled = False
-    End Sub
-
     Private Sub mnuidbisourcebankbranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebankbranch.ItemClick
         MainformDisplay()
         frmidbisourcebkbrmast.MdiParent = Me

@@ -406,6 +406,13 @@ Partial Public Class frmMenu
         Me.mnuNorbenoICMSDst.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoDSA_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDSA.ItemClick
+        MainformDisplay()
+        frmidbidsamast.MdiParent = Me
+        frmidbidsamast.Show()
+        Me.mnuNorbenoDSA.Enabled = False
+    End Sub
+
     Private Sub mnuNorbenoTeamLeaderAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamLeaderAgent.ItemClick
         MainformDisplay()
         frmidbiteamleaderagentmast.MdiParent = Me

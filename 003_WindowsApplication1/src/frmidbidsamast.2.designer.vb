@@ -1,6 +1,12 @@
 Partial Class frmidbidsamast
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents leBranchCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtBranchName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
+    Friend WithEvents leCityMast As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leStateMast As DevExpress.XtraEditors.LookUpEdit
     Friend WithEvents GrpContactDetails As DevExpress.XtraEditors.GroupControl
     Friend WithEvents lblFaxNumber As DevExpress.XtraEditors.LabelControl
     Friend WithEvents lblContactPerson As DevExpress.XtraEditors.LabelControl

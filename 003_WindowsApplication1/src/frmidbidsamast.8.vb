@@ -50,15 +50,15 @@ Partial Public Class frmidbidsamast
     Dim IsExiting As Boolean
     ' User defined event declarations
     ' Events to be associated with Toolbar
-    Event frmAdd As frmAddEventHandler
-    Event frmEdit As frmEditEventHandler
-    Event frmDelete As frmDeleteEventHandler
-    Event frmRefresh As frmRefreshEventHandler
-    Event frmSave As frmSaveEventHandler
-    Event frmBrowse As frmBrowseEventHandler
-    Event frmFind As frmFindEventHandler
-    Event frmExcel As frmExcelEventHandler
-    Event frmExit As frmExitEventHandler
+    Private Event frmAdd As frmAddEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmFind As frmFindEventHandler
+    Private Event frmExcel As frmExcelEventHandler
+    Private Event frmExit As frmExitEventHandler
 
 #End Region 'Class variables Declaration
 
