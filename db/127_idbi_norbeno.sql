@@ -352,3 +352,38 @@ BEGIN
           trim(iccity), trim(icstate), trim(icpin), trim(iccountry), trim(icphonenumber), trim(icfaxnumber),
           trim(icmobilenumber), trim(icsendsms), trim(iicemailaddress), trim(iccontactperson)]);
 END $$;
+
+-- The agent master: its Find names the table tblNORBENOAgent, a view of it.
+CREATE TABLE zensatro.tblidbiagent (
+  cagentcode varchar(10) PRIMARY KEY,
+  cagentname varchar(50) NOT NULL,
+  cregioncode varchar(10), ccitycode varchar(5), cbranchcode varchar(10), cteamleaderid varchar(10),
+  cagentcatg varchar(10), cpan varchar(10),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  ccity varchar(50), cstate varchar(50), cpin varchar(10), ccountry varchar(50),
+  cphonenumber varchar(30), cfaxnumber varchar(30), cmobilenumber varchar(30), csendsms varchar(1),
+  cemailaddress varchar(100), ccontactperson varchar(50),
+  cbankname varchar(50), cbankbranchname varchar(50), cbankaccountno varchar(30), cbankmicrcode varchar(15),
+  cemployee varchar(1));
+CREATE VIEW zensatro.tblnorbenoagent AS SELECT * FROM zensatro.tblidbiagent;
+
+CREATE PROCEDURE zensatro.sp_idbiagentmast(OUT oresult varchar, IN iuact varchar, IN icagentcode varchar,
+  IN icagentname varchar, IN icbranchcode varchar, IN icregioncode varchar, IN icteamleaderid varchar,
+  IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iccity varchar, IN icstate varchar,
+  IN icpin varchar, IN iccountry varchar, IN icphonenumber varchar, IN icfaxnumber varchar, IN icmobilenumber varchar,
+  IN icsendsms varchar, IN icemailaddress varchar, IN iccontactperson varchar, IN iccitycode varchar,
+  IN icagentcatg varchar, IN icpan varchar, IN icbankname varchar, IN icbankbranchname varchar,
+  IN icbankaccountno varchar, IN icbankmicrcode varchar, IN icemployee varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbiagent', 'cagentcode', iuact, trim(icagentcode),
+    ARRAY['cagentname', 'cbranchcode', 'cregioncode', 'cteamleaderid', 'caddress1', 'caddress2', 'caddress3', 'ccity',
+          'cstate', 'cpin', 'ccountry', 'cphonenumber', 'cfaxnumber', 'cmobilenumber', 'csendsms', 'cemailaddress',
+          'ccontactperson', 'ccitycode', 'cagentcatg', 'cpan', 'cbankname', 'cbankbranchname', 'cbankaccountno',
+          'cbankmicrcode', 'cemployee'],
+    ARRAY[trim(icagentname), trim(icbranchcode), trim(icregioncode), trim(icteamleaderid), trim(icaddress1),
+          trim(icaddress2), trim(icaddress3), trim(iccity), trim(icstate), trim(icpin), trim(iccountry),
+          trim(icphonenumber), trim(icfaxnumber), trim(icmobilenumber), trim(icsendsms), trim(icemailaddress),
+          trim(iccontactperson), trim(iccitycode), trim(icagentcatg), trim(icpan), trim(icbankname),
+          trim(icbankbranchname), trim(icbankaccountno), trim(icbankmicrcode), trim(icemployee)]);
+END $$;

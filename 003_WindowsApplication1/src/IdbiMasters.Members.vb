@@ -384,3 +384,196 @@ Partial Public Class frmidbidsamast
         End With
     End Sub
 End Class
+
+Partial Public Class frmidbiagentmast
+    Private Sub frmidbiagentmast_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not IsExiting Then e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' Joins the screen's handlers, which its pieces write without Handles clauses, to their events (toolbar, help
+    ''' key, checks as the user leaves a field), builds the toolbar, fills the navigator and the look-ups and shows
+    ''' the first agent, read-only.
+    ''' </summary>
+    Private Sub frmidbiagentmast_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        moLDToolBar = New LDToolBar
+        moDataTable = New DataTable
+        moLdcommFunc = New LDcommonFunctions
+        AddHandler frmDelete, AddressOf frmidbiagentmast_frmDelete
+        AddHandler frmEdit, AddressOf frmidbiagentmast_frmEdit
+        AddHandler frmExit, AddressOf frmidbiagentmast_frmExit
+        AddHandler frmRefresh, AddressOf frmidbiagentmast_frmRefresh
+        AddHandler frmSave, AddressOf frmidbiagentmast_frmSave
+        AddHandler frmFind, AddressOf frmidbiagentmast_frmFind
+        AddHandler frmExcel, AddressOf frmidbiagentmast_frmExcel
+        For Each loControl As Control In {ctxtAgentCode, leRegionCode, leCityCode, leBranchCode, leTeamLeaderDSTCode, leAgentCategoryCode, ctxtPANNumber, ctxtAddress1,
+                                         ctxtAddress2, ctxtAddress3, ctxtPinCode, leStateMast, ctxtCountry, ctxtPhonenumber, ctxtFaxnumber, ctxtMobileNumber, chkSendSMS,
+                                         ctxtEmailID, ctxtContactPerson, ctxtBankName, ctxtAccountNumber, ctxtBranchName, ctxtMICRCode, chkEmployee}
+            AddHandler loControl.KeyDown, AddressOf ctxtAgentCode_KeyDown
+        Next
+        AddHandler ctxtAgentCode.Leave, AddressOf ctxtAgentCode_Leave
+        AddHandler ctxtAgentName.Leave, AddressOf ctxtAgentName_Leave
+        AddHandler leRegionCode.Leave, AddressOf leRegionCode_Leave
+        AddHandler leRegionCode.LostFocus, AddressOf leRegionCode_LostFocus
+        AddHandler leCityCode.Leave, AddressOf leCityCode_Leave
+        AddHandler leCityCode.LostFocus, AddressOf leCityCode_LostFocus
+        AddHandler leBranchCode.Leave, AddressOf leBranchCode_Leave
+        AddHandler leBranchCode.LostFocus, AddressOf leBranchCode_LostFocus
+        AddHandler leTeamLeaderDSTCode.Leave, AddressOf leTeamLeaderDSTCode_Leave
+        AddHandler leTeamLeaderDSTCode.LostFocus, AddressOf leTeamLeaderDSTCode_LostFocus
+        AddHandler leAgentCategoryCode.Leave, AddressOf leAgentCategoryCode_Leave
+        AddHandler leAgentCategoryCode.LostFocus, AddressOf leAgentCategoryCode_LostFocus
+        AddHandler ctxtPinCode.Leave, AddressOf ctxtPinCode_Leave
+        AddHandler SizeChanged, AddressOf frmidbiagentmast_SizeChanged
+        AddHandler KeyDown, AddressOf frmidbiagentmast_KeyDown
+
+        moLdcommFunc.LD_DisableCloseButton(Me.Handle)
+        For Each loLookUp In {leRegionCode, leCityCode, leBranchCode, leTeamLeaderDSTCode, leAgentCategoryCode, leCityMast, leStateMast}
+            loLookUp.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        Next
+        Me.Top = 0
+        Me.Left = 0
+        Try
+            moLDToolBar.LD_ToolBar(Me, brMainMenu, Bar1, New ArrayList From {"&Add$0", "&Edit$1", "&Delete$2", "&Save$3", "Ex&cel$4", "Sear&ch$5", "&Browse$6", "E&xit$7"})
+            FillDNFillDisplay()
+            FillComboBox()
+            If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0)(0).ToString)
+            moLdcommFunc.LD_EnableChange(Me, False)
+            For Each loItem As Object In brMainMenu.Items
+                loItem.enabled = loItem.name <> "Save"
+            Next
+            WaitForm.Instance("Loading...") = False
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    Private Sub FillDNFillDisplay()
+        Try
+            Dim lcErr As String = ""
+            moDataTable = LD_DataTable(" Select tblidbiagent.cAgentcode as cAgentcode From tblidbiagent tblidbiagent Order by tblidbiagent.cAgentcode ", gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then
+                XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                Exit Sub
+            End If
+            If moDataTable.Rows.Count > 0 Then DNFillDisplay.DataSource = moDataTable.DefaultView
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Loads one agent by code, with the names of its region, city, branch, team leader and category.</summary>
+    Private Sub DisplayRecords(ByVal Lcstr As String)
+        Try
+            Dim lcErr As String = ""
+            Dim lcQuery As String = ""
+            If Lcstr = Nothing Then Exit Sub
+            lcQuery &= " Select tblidbiagent.cAgentcode as cAgentcode, tblidbiagent.cAgentname as cAgentname, tblidbiagent.cRegioncode as CREGIONCODE, "
+            lcQuery &= " tblidbiregion.cRegionname as CREGIONNAME, tblidbiagent.cCitycode as CCITYCODE, tblidbicity.cCityname as CCITYNAME, "
+            lcQuery &= " tblidbiagent.cBranchcode as CSBRCODE, tblidbisourcebr.cSbrname as CSBRNAME, tblidbiagent.cTeamleaderid as CTEAMLEADERAGENTCODE, "
+            lcQuery &= " tblidbiteamleaderagent.cTeamleaderagentname as CTEAMLEADERAGENTNAME, tblidbiagent.cAgentcatg as CAGENTCATGCODE, "
+            lcQuery &= " tblidbiagentcatg.cAgentcatgname as CAGENTCATGNAME, tblidbiagent.cPan as cPan, tblidbiagent.cAddress1 as cAddress1, "
+            lcQuery &= " tblidbiagent.cAddress2 as cAddress2, tblidbiagent.cAddress3 as cAddress3, tblidbiagent.cCity as cCity, tblidbiagent.cPin as cPin, "
+            lcQuery &= " tblidbiagent.cState as cState, tblidbiagent.cCountry as cCountry, tblidbiagent.cPhonenumber as cPhonenumber, "
+            lcQuery &= " tblidbiagent.cFaxnumber as cFaxnumber, tblidbiagent.cMobilenumber as cMobilenumber, tblidbiagent.cSendsms as cSendsms, "
+            lcQuery &= " tblidbiagent.cEmailaddress as cEmailaddress, tblidbiagent.cContactperson as cContactperson, tblidbiagent.cBankname as cBankname, "
+            lcQuery &= " tblidbiagent.cBankbranchname as cBankbranchname, tblidbiagent.cBankaccountno as cBankaccountno, "
+            lcQuery &= " tblidbiagent.cBankmicrcode as cBankmicrcode, tblidbiagent.cEmployee as cEmployee "
+            lcQuery &= " From tblidbiagent tblidbiagent, tblidbiregion tblidbiregion, tblidbicity tblidbicity, tblidbisourcebr tblidbisourcebr, "
+            lcQuery &= " tblidbiteamleaderagent tblidbiteamleaderagent, tblidbiagentcatg tblidbiagentcatg "
+            lcQuery &= " Where tblidbiagent.cRegioncode = tblidbiregion.cRegioncode(+) and tblidbiagent.cCitycode = tblidbicity.cCitycode(+) "
+            lcQuery &= " and tblidbiagent.cBranchcode = tblidbisourcebr.cSbrcode(+) and tblidbiagent.cTeamleaderid = tblidbiteamleaderagent.cTeamleaderagentcode(+) "
+            lcQuery &= " and tblidbiagent.cAgentcatg = tblidbiagentcatg.cAgentcatgcode(+) "
+            ' The program's data call takes no bind values (HO and Branch alike): the code's quotes are doubled.
+            lcQuery &= " and tblidbiagent.cAgentcode = '" & Lcstr.Trim.Replace("'", "''") & "' "
+            Dim dt As DataTable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            If dt.Rows.Count = 0 Then Exit Sub
+            ctxtAgentCode.Text = Trim(dt(0).Item("cAgentcode").ToString)
+            ctxtAgentName.Text = Trim(dt(0).Item("cAgentname").ToString)
+            leRegionCode.Text = Trim(dt(0).Item("CREGIONCODE").ToString)
+            ctxtNORBENORegionName.Text = Trim(dt(0).Item("CREGIONNAME").ToString)
+            leCityCode.Text = Trim(dt(0).Item("CCITYCODE").ToString)
+            ctxtNORBENOCityName.Text = Trim(dt(0).Item("CCITYNAME").ToString)
+            leBranchCode.Text = Trim(dt(0).Item("CSBRCODE").ToString)
+            ctxtNORBENOBarnchName.Text = Trim(dt(0).Item("CSBRNAME").ToString)
+            leTeamLeaderDSTCode.Text = Trim(dt(0).Item("CTEAMLEADERAGENTCODE").ToString)
+            ctxtTeamLeaderDSTName.Text = Trim(dt(0).Item("CTEAMLEADERAGENTNAME").ToString)
+            leAgentCategoryCode.Text = Trim(dt(0).Item("CAGENTCATGCODE").ToString)
+            ctxtAgentCategoryName.Text = Trim(dt(0).Item("CAGENTCATGNAME").ToString)
+            ctxtPANNumber.Text = Trim(dt(0).Item("cPan").ToString)
+            ctxtAddress1.Text = Trim(dt(0).Item("cAddress1").ToString)
+            ctxtAddress2.Text = Trim(dt(0).Item("cAddress2").ToString)
+            ctxtAddress3.Text = Trim(dt(0).Item("cAddress3").ToString)
+            leCityMast.Text = Trim(dt(0).Item("cCity").ToString)
+            ctxtPinCode.Text = Trim(dt(0).Item("cPin").ToString)
+            leStateMast.Text = Trim(dt(0).Item("cState").ToString)
+            ctxtCountry.Text = Trim(dt(0).Item("cCountry").ToString)
+            ctxtPhonenumber.Text = Trim(dt(0).Item("cPhonenumber").ToString)
+            ctxtFaxnumber.Text = Trim(dt(0).Item("cFaxnumber").ToString)
+            ctxtMobileNumber.Text = Trim(dt(0).Item("cMobilenumber").ToString)
+            chkSendSMS.Checked = Trim(dt(0).Item("cSendsms").ToString) = "Y"
+            ctxtEmailID.Text = Trim(dt(0).Item("cEmailaddress").ToString)
+            ctxtContactPerson.Text = Trim(dt(0).Item("cContactperson").ToString)
+            ctxtBankName.Text = Trim(dt(0).Item("cBankname").ToString)
+            ctxtBranchName.Text = Trim(dt(0).Item("cBankbranchname").ToString)
+            ctxtAccountNumber.Text = Trim(dt(0).Item("cBankaccountno").ToString)
+            ctxtMICRCode.Text = Trim(dt(0).Item("cBankmicrcode").ToString)
+            chkEmployee.Checked = Trim(dt(0).Item("cEmployee").ToString) = "Y"
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Raises the toolbar item's event by the item's name.</summary>
+    Private Sub BarManager_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brMainMenu.ItemClick
+        Try
+            Select Case e.Item.Name
+                Case "Add" : RaiseEvent frmAdd()
+                Case "Edit" : RaiseEvent frmEdit()
+                Case "Save" : RaiseEvent frmSave()
+                Case "Refresh" : RaiseEvent frmRefresh()
+                Case "Delete" : RaiseEvent frmDelete()
+                Case "Browse" : RaiseEvent frmBrowse()
+                Case "Find" : RaiseEvent frmFind()
+                Case "Exit" : RaiseEvent frmExit()
+                Case "Excel" : RaiseEvent frmExcel()
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Clears the form for a new agent ("I"); Refresh, Exit and the navigator rest meanwhile.</summary>
+    Private Sub frmidbiagentmast_frmAdd() Handles Me.frmAdd
+        moLdcommFunc.LD_ClearControls(Me)
+        mCucat = "I"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        DNFillDisplay.Enabled = False
+        ctxtAgentCode.Focus()
+    End Sub
+
+    ''' <summary>Opens the browse list of agents and shows the one picked.</summary>
+    Private Sub frmidbiagentmast_frmBrowse() Handles Me.frmBrowse
+        Dim loBrowse As New FrmCommonBrowse
+        Dim lcQuery As String = ""
+        lcQuery &= " Select tblidbiagent.cAgentcode as ""Agent Code"", tblidbiagent.cAgentname as ""Agent Name"", tblidbiagent.cRegioncode as ""Region Code"", "
+        lcQuery &= " tblidbiagent.cBranchcode as ""Branch Code"", tblidbiagent.cTeamleaderid as ""Team Leader"", tblidbiagent.cAgentcatg as ""Agent Category"", "
+        lcQuery &= " tblidbiagent.cPan as ""PAN"", tblidbiagent.cCity as ""City"", tblidbiagent.cState as ""State"" "
+        lcQuery &= " From tblidbiagent tblidbiagent Order by tblidbiagent.cAgentcode "
+        With loBrowse
+            .pcBrowFormCap = "Browse : NORBENO-Agent Master Details"
+            .pcColWidth = "100,200,100,100,100,100,100,150,150"
+            .pcBrowQuery = lcQuery
+            .pcBrowseInputString = "cAgentcode"
+            .ShowDialog(Me)
+            If .pcBrowRetString = String.Empty Then Exit Sub
+            DisplayRecords(.pcBrowRetString)
+            DNFillDisplay.Position = .pnNetPosition
+        End With
+    End Sub
+End Class

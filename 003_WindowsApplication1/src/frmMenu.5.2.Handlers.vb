@@ -73,13 +73,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoFranchisee.Enabled = False
     End Sub
 
-    Private Sub mnuNorbenoAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoAgent.ItemClick
-        MainformDisplay()
-        frmidbiagentmast.MdiParent = Me
-        frmidbiagentmast.Show()
-        Me.mnuNorbenoAgent.Enabled = False
-    End Sub
-
 
     Private Sub mnuBank_ItemClick(ByVal sender As System.Object,
                                   ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBank.ItemClick

@@ -406,6 +406,13 @@ Partial Public Class frmMenu
         Me.mnuNorbenoICMSDst.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoAgent.ItemClick
+        MainformDisplay()
+        frmidbiagentmast.MdiParent = Me
+        frmidbiagentmast.Show()
+        Me.mnuNorbenoAgent.Enabled = False
+    End Sub
+
     Private Sub mnuNorbenoDSA_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDSA.ItemClick
         MainformDisplay()
         frmidbidsamast.MdiParent = Me

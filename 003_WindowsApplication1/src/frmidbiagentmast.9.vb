@@ -26,19 +26,18 @@ Partial Public Class frmidbiagentmast
     Private mCucat As String
 
     ''' <summary>
-    ''' These events have no access modifier, so Visual Basic makes them Public. The host subscribes
-    ''' to them to carry out the toolbar actions, and each handler delegate type fixes the signature
-    ''' it must match.
+    ''' One event per toolbar action: the form's own toolbar raises them and its own handlers take them, so they
+    ''' are as private as their delegate types.
     ''' </summary>
-    Event frmAdd As frmAddEventHandler
-    Event frmEdit As frmEditEventHandler
-    Event frmDelete As frmDeleteEventHandler
-    Event frmRefresh As frmRefreshEventHandler
-    Event frmBrowse As frmBrowseEventHandler
-    Event frmSave As frmSaveEventHandler
-    Event frmFind As frmFindEventHandler
-    Event frmExcel As frmExcelEventHandler
-    Event frmExit As frmExitEventHandler
+    Private Event frmAdd As frmAddEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmFind As frmFindEventHandler
+    Private Event frmExcel As frmExcelEventHandler
+    Private Event frmExit As frmExitEventHandler
 
     Private IsExiting As Boolean
 
