@@ -1,0 +1,579 @@
+Option Compare Text
+Imports DevExpress.XtraEditors
+
+' Members the NORBENO (IDBI) masters' files call (group B-IDBI-UTI-masters) that no piece of this program's version
+' of the screen holds: the delegate types of their toolbar events and the look-ups their Load fills, written as the
+' DST master's own piece (frmidbidstmast.4.2.vb) has them, with the columns each screen's designer and SQL read.
+
+Partial Public Class frmidbidealermast
+    Private Delegate Sub frmAddEventHandler()
+    Private Delegate Sub frmBrowseEventHandler()
+    Private Delegate Sub frmDeleteEventHandler()
+    Private Delegate Sub frmEditEventHandler()
+    Private Delegate Sub frmExcelEventHandler()
+    Private Delegate Sub frmExitEventHandler()
+    Private Delegate Sub frmFindEventHandler()
+    Private Delegate Sub frmRefreshEventHandler()
+    Private Delegate Sub frmSaveEventHandler()
+
+    ''' <summary>
+    ''' Fills the dealer's look-ups (region, branch, team leader agent, franchisee, agent category, city, state) with
+    ''' the columns of the designer's look-up columns.
+    ''' </summary>
+    Private Sub FillComboBox()
+        Dim mStrQuery As String
+        mStrQuery = " Select tblidbiregion.cRegionCode as CREGIONCODE, tblidbiregion.cRegionname as CREGIONNAME from tblidbiregion tblidbiregion "
+        LD_FillLookUpCombo(leRegionCode, mStrQuery, gcUserId, gcUserPass, gcDatastring(0), Nothing)
+        mStrQuery = " Select tblidbisourceBr.cSbrcode as CSBRCODE, tblidbisourceBr.cSBRNAME as CSBRNAME from tblidbisourceBr tblidbisourceBr "
+        LD_FillLookUpCombo(leBranchCode, mStrQuery, gcUserId, gcUserPass, gcDatastring(0), Nothing)
+        mStrQuery = " Select tblidbiteamleaderagent.cTeamleaderagentcode as CTEAMLEADERAGENTCODE, tblidbiteamleaderagent.cTeamleaderagentname as CTEAMLEADERAGENTNAME from tblidbiteamleaderagent tblidbiteamleaderagent "
+        LD_FillLookUpCombo(leTeamLeaderId, mStrQuery, gcUserId, gcUserPass, gcDatastring(0), Nothing)
+        mStrQuery = " Select tblidbifranchisee.cFranchiseecode as CFRANCHISEECODE, tblidbifranchisee.cFranchiseename as CFRANCHISEENAME from tblidbifranchisee tblidbifranchisee "
+        LD_FillLookUpCombo(leFranchiseeID, mStrQuery, gcUserId, gcUserPass, gcDatastring(0), Nothing)
+        mStrQuery = " Select tblidbiagentcatg.cAgentcatgcode as CAGENTCATGCODE, tblidbiagentcatg.cAgentcatgname as CAGENTCATGNAME from tblidbiagentcatg tblidbiagentcatg "
+        LD_FillLookUpCombo(leAgentCode, mStrQuery, gcUserId, gcUserPass, gcDatastring(0), Nothing)
+        mStrQuery = " Select tblIdbicity.cCitycode as CCITYCODE, tblIdbicity.cCityname as CCITY from tblIdbicity tblIdbicity "
+        LD_FillLookUpCombo(leCityMast, mStrQuery, gcUserId, gcUserPass, gcDatastring(0), Nothing)
+        mStrQuery = " Select tblidbistate.cStatecode as CSTATECODE, tblidbistate.cStatename as CSTATE from tblidbistate tblidbistate "
+        LD_FillLookUpCombo(leStateMast, mStrQuery, gcUserId, gcUserPass, gcDatastring(0), Nothing)
+    End Sub
+End Class
+
+Partial Public Class frmidbiteamleaderagentmast
+    ''' <summary>
+    ''' Loads one team leader agent by code into the form, with the names of its region, city, branch and agent
+    ''' category from their masters. When no row matches, the controls keep what they showed.
+    ''' </summary>
+    Private Sub DisplayRecords(ByVal Lcstr As String)
+        Dim lcQuery As String = ""
+        Dim lcErrStr As String = ""
+        Dim loDt As DataTable
+        Try
+            If Lcstr = Nothing Then Exit Sub
+            lcQuery &= " Select tblidbiteamleaderagent.cTeamleaderagentcode as cTeamleaderagentcode, tblidbiteamleaderagent.cTeamleaderagentname as cTeamleaderagentname, "
+            lcQuery &= " tblidbiteamleaderagent.cRegioncode as CREGIONCODE, tblidbiregion.cRegionname as CREGIONNAME, "
+            lcQuery &= " tblidbiteamleaderagent.cCitycode as CCITYCODE, tblidbicity.cCityname as CCITYNAME, "
+            lcQuery &= " tblidbiteamleaderagent.cBranchcode as CSBRCODE, tblidbisourcebr.cSbrname as CSBRNAME, "
+            lcQuery &= " tblidbiteamleaderagent.cAgentcatg as CAGENTCATGCODE, tblidbiagentcatg.cAgentcatgname as CAGENTCATGNAME, "
+            lcQuery &= " tblidbiteamleaderagent.cPan, tblidbiteamleaderagent.cAddress1, tblidbiteamleaderagent.cAddress2, tblidbiteamleaderagent.cAddress3, "
+            lcQuery &= " tblidbiteamleaderagent.cCity, tblidbiteamleaderagent.cPin, tblidbiteamleaderagent.cState, tblidbiteamleaderagent.cCountry, "
+            lcQuery &= " tblidbiteamleaderagent.cPhonenumber, tblidbiteamleaderagent.cFaxnumber, tblidbiteamleaderagent.cMobilenumber, tblidbiteamleaderagent.cSendsms, "
+            lcQuery &= " tblidbiteamleaderagent.cEmailaddress, tblidbiteamleaderagent.cContactperson, tblidbiteamleaderagent.cBankname, tblidbiteamleaderagent.cBankbranchname, "
+            lcQuery &= " tblidbiteamleaderagent.cBankaccountno, tblidbiteamleaderagent.cBankmicrcode, tblidbiteamleaderagent.cEmployee "
+            lcQuery &= " From tblidbiteamleaderagent tblidbiteamleaderagent, tblidbiregion tblidbiregion, tblidbicity tblidbicity, "
+            lcQuery &= " tblidbisourcebr tblidbisourcebr, tblidbiagentcatg tblidbiagentcatg "
+            lcQuery &= " Where tblidbiteamleaderagent.cRegioncode = tblidbiregion.cRegioncode(+) and tblidbiteamleaderagent.cCitycode = tblidbicity.cCitycode(+) "
+            lcQuery &= " and tblidbiteamleaderagent.cBranchcode = tblidbisourcebr.cSbrcode(+) and tblidbiteamleaderagent.cAgentcatg = tblidbiagentcatg.cAgentcatgcode(+) "
+            ' The program's data call takes no bind values (HO and Branch alike): the code's quotes are doubled.
+            lcQuery &= " and tblidbiteamleaderagent.cTeamleaderagentcode = '" & Lcstr.Trim.Replace("'", "''") & "' "
+            loDt = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
+            If lcErrStr.Trim.Substring(0, 2) <> "99" Then XtraMessageBox.Show(lcErrStr.Substring(2).Trim(), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            If loDt.Rows.Count = 0 Then Exit Sub
+            ctxtTeamleaderagentcode.Text = Trim(loDt(0).Item("cTeamleaderagentcode").ToString)
+            ctxtTeamleaderagentname.Text = Trim(loDt(0).Item("cTeamleaderagentname").ToString)
+            leRegionCode.Text = loDt(0).Item("CREGIONCODE").ToString
+            ctxtNORBENORegionName.Text = Trim(loDt(0).Item("CREGIONNAME").ToString)
+            leCityCode.Text = loDt(0).Item("CCITYCODE").ToString
+            ctxtNORBENOCityName.Text = Trim(loDt(0).Item("CCITYNAME").ToString)
+            leBranchCode.Text = loDt(0).Item("CSBRCODE").ToString
+            ctxtNORBENOBranchName.Text = Trim(loDt(0).Item("CSBRNAME").ToString)
+            leAgentCode.Text = loDt(0).Item("CAGENTCATGCODE").ToString
+            ctxtNORBENOAgentname.Text = Trim(loDt(0).Item("CAGENTCATGNAME").ToString)
+            ctxtPanNumber.Text = Trim(loDt(0).Item("cPan").ToString)
+            ctxtAddress1.Text = Trim(loDt(0).Item("cAddress1").ToString)
+            ctxtAddress2.Text = Trim(loDt(0).Item("cAddress2").ToString)
+            ctxtAddress3.Text = Trim(loDt(0).Item("cAddress3").ToString)
+            leCityMast.Text = Trim(loDt(0).Item("cCity").ToString)
+            ctxtPinCode.Text = Trim(loDt(0).Item("cPin").ToString)
+            leStateMast.Text = Trim(loDt(0).Item("cState").ToString)
+            ctxtCountry.Text = Trim(loDt(0).Item("cCountry").ToString)
+            ctxtPhonenumber.Text = Trim(loDt(0).Item("cPhonenumber").ToString)
+            ctxtFaxnumber.Text = Trim(loDt(0).Item("cFaxnumber").ToString)
+            ctxtMobileNumber.Text = Trim(loDt(0).Item("cMobilenumber").ToString)
+            chkSendSMS.Checked = Trim(loDt(0).Item("cSendsms").ToString) = "Y"
+            ctxtEmailID.Text = Trim(loDt(0).Item("cEmailaddress").ToString)
+            ctxtContactPerson.Text = Trim(loDt(0).Item("cContactperson").ToString)
+            ctxtBankName.Text = Trim(loDt(0).Item("cBankname").ToString)
+            ctxtBranchName.Text = Trim(loDt(0).Item("cBankbranchname").ToString)
+            ctxtAccountNumber.Text = Trim(loDt(0).Item("cBankaccountno").ToString)
+            ctxtMICRCode.Text = Trim(loDt(0).Item("cBankmicrcode").ToString)
+            chkEmployee.Checked = Trim(loDt(0).Item("cEmployee").ToString) = "Y"
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Raises the toolbar item's event by the item's name, as the screen's handlers take them.</summary>
+    Private Sub BarManager_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brMainMenu.ItemClick
+        Try
+            Select Case e.Item.Name
+                Case "Add" : RaiseEvent frmAdd()
+                Case "Edit" : RaiseEvent frmEdit()
+                Case "Save" : RaiseEvent frmSave()
+                Case "Refresh" : RaiseEvent frmRefresh()
+                Case "Delete" : RaiseEvent frmDelete()
+                Case "Browse" : RaiseEvent frmBrowse()
+                Case "Find" : RaiseEvent frmFind()
+                Case "Exit" : RaiseEvent frmExit()
+                Case "Excel" : RaiseEvent frmExcel()
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Clears the form for a new team leader agent ("I"); Refresh, Exit and the navigator rest meanwhile.</summary>
+    Private Sub frmidbiteamleaderagentmast_frmAdd() Handles Me.frmAdd
+        moLdcommFunc.LD_ClearControls(Me)
+        mCucat = "I"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        DNFillDisplay.Enabled = False
+        ctxtTeamleaderagentcode.Focus()
+    End Sub
+
+    ''' <summary>Opens the browse list of team leader agents and shows the one picked.</summary>
+    Private Sub frmidbiteamleaderagentmast_frmBrowse() Handles Me.frmBrowse
+        Dim loBrowse As New FrmCommonBrowse
+        Dim lcQuery As String = ""
+        lcQuery &= " Select tblidbiteamleaderagent.cTeamleaderagentcode as ""TeamLeader Agent Code"", tblidbiteamleaderagent.cTeamleaderagentname as ""TeamLeader Agent Name"", "
+        lcQuery &= " tblidbiteamleaderagent.cRegioncode as ""Region Code"", tblidbiteamleaderagent.cCitycode as ""City Code"", "
+        lcQuery &= " tblidbiteamleaderagent.cBranchcode as ""Branch Code"", tblidbiteamleaderagent.cAgentcatg as ""Agent Category"", "
+        lcQuery &= " tblidbiteamleaderagent.cPan as ""PAN"", tblidbiteamleaderagent.cCity as ""City"", tblidbiteamleaderagent.cState as ""State"" "
+        lcQuery &= " From tblidbiteamleaderagent tblidbiteamleaderagent Order by tblidbiteamleaderagent.cTeamleaderagentcode "
+        With loBrowse
+            .pcBrowFormCap = "Browse : NORBENO Team Leader Agent Master Details"
+            .pcColWidth = "100,200,100,100,100,100,100,150,150"
+            .pcBrowQuery = lcQuery
+            .pcBrowseInputString = "cTeamleaderagentcode"
+            .ShowDialog(Me)
+            If .pcBrowRetString = String.Empty Then Exit Sub
+            DisplayRecords(.pcBrowRetString)
+            DNFillDisplay.Position = .pnNetPosition
+        End With
+    End Sub
+
+    ''' <summary>After a Yes, deletes the team leader agent shown ("D") through the procedure its Save calls.</summary>
+    Private Sub frmidbiteamleaderagentmast_frmDelete() Handles Me.frmDelete
+        If moDataTable.Rows.Count = 0 Then
+            XtraMessageBox.Show("No TeamLeader Agent Master Details Exist", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        If XtraMessageBox.Show("Do You Want To Delete", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        mCucat = "D"
+        Dim laValues As New ArrayList From {"oresult¥O¥C¥", "iuact¥I¥C¥" & mCucat, "icteamleaderagentcode¥I¥C¥" & ctxtTeamleaderagentcode.Text.Trim}
+        For Each lcName In {"icteamleaderagentname", "icbranchcode", "icregioncode", "icaddress1", "icaddress2", "icaddress3", "iccity", "icstate", "icpin", "iccountry",
+                            "icphonenumber", "icfaxnumber", "icmobilenumber", "icsendsms", "icemailaddress", "iccontactperson", "iccitycode", "icagentcatg", "icpan",
+                            "icbankname", "icbankbranchname", "icbankaccountno", "icbankmicrcode", "icemployee"}
+            laValues.Add(lcName & "¥I¥C¥")
+        Next
+        Dim lcReturn As String = LD_ExecProcedure("ZENSATRO.SP_IDBITEAMLEADERAGENTMAST", laValues, gcUserId, gcUserPass, gcDataString(0), 1)
+        If lcReturn.Substring(0, 2) <> "99" Then
+            XtraMessageBox.Show(Split(lcReturn, "~")(0).Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        FillDNFillDisplay()
+        XtraMessageBox.Show("TeamLeader Agent Master Details Deleted Successfully", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
+        moLdcommFunc.LD_ClearControls(Me)
+        moLdcommFunc.LD_EnableChange(Me, False)
+        If moDataTable.Rows.Count > 0 Then
+            DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
+            DNFillDisplay.Enabled = True
+        End If
+    End Sub
+
+    ''' <summary>Opens the team leader agent shown for change ("U"); its code stays locked.</summary>
+    Private Sub frmidbiteamleaderagentmast_frmEdit() Handles Me.frmEdit
+        If moDataTable.Rows.Count = 0 Then
+            XtraMessageBox.Show("No TeamLeader Agent Master Details Exist", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        mCucat = "U"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Edit")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        ctxtTeamleaderagentcode.Enabled = False
+        DNFillDisplay.Enabled = False
+        ctxtTeamleaderagentname.Focus()
+    End Sub
+
+    ''' <summary>After a Yes, closes the screen and gives its menu item back.</summary>
+    Private Sub frmidbiteamleaderagentmast_frmExit() Handles Me.frmExit
+        If XtraMessageBox.Show("Do You Want To Exit", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        IsExiting = True
+        frmMenu.mnuNorbenoTeamLeaderAgent.Enabled = True
+        Me.Close()
+    End Sub
+End Class
+
+Partial Public Class frmidbidsamast
+    ''' <summary>
+    ''' Builds the screen and joins its handlers, which its pieces write without Handles clauses, to their events:
+    ''' the toolbar's, the navigator's, the help key of each field and the checks as the user leaves a field.
+    ''' </summary>
+    Public Sub New()
+        WaitForm.Instance("Loading...", Me) = True
+        InitializeComponent()
+        moLDToolBar = New LDToolBar
+        moDataTable = New DataTable
+        moLdcommFunc = New LDcommonFunctions
+        AddHandler frmDelete, AddressOf frmidbidsamast_frmDelete
+        AddHandler frmEdit, AddressOf frmidbidsamast_frmEdit
+        AddHandler frmExit, AddressOf frmidbidsamast_frmExit
+        AddHandler frmRefresh, AddressOf frmidbidsamast_frmRefresh
+        AddHandler frmSave, AddressOf frmidbidsamast_frmSave
+        AddHandler frmFind, AddressOf frmidbidsamast_frmFind
+        AddHandler frmExcel, AddressOf frmidbidsamast_frmExcel
+        AddHandler DNFillDisplay.ButtonClick, AddressOf DNFillDisplay_ButtonClick
+        For Each loControl As Control In {ctxtDSACode, ctxtDSAName, leRegionCode, leBranchCode, ctxtAddress1, ctxtAddress2, ctxtAddress3, leCityMast, ctxtPinCode,
+                                         leStateMast, ctxtCountry, ctxtPhonenumber, ctxtFaxnumber, ctxtMobileNumber, chkSendSMS, ctxtEmailID, ctxtContactPerson}
+            AddHandler loControl.KeyDown, AddressOf ctxtDSACode_KeyDown
+        Next
+        AddHandler ctxtDSACode.Leave, AddressOf ntxtOccupationCode_Leave
+        AddHandler ctxtDSAName.Leave, AddressOf ctxtDSAName_Leave
+        AddHandler leRegionCode.LostFocus, AddressOf leRegionCode_LostFocus
+        AddHandler leRegionCode.Leave, AddressOf leRegionCode_Leave
+        AddHandler leBranchCode.LostFocus, AddressOf leBranchCode_LostFocus
+        AddHandler leBranchCode.Leave, AddressOf ctxtOccupationName_Leave
+        AddHandler ctxtPinCode.Leave, AddressOf ctxtPinCode_Leave
+        AddHandler SizeChanged, AddressOf frmidbidsamast_SizeChanged
+        AddHandler KeyDown, AddressOf frmidbidsamast_KeyDown
+    End Sub
+
+    Private Sub frmidbidsamast_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not IsExiting Then e.Cancel = True
+    End Sub
+
+    ''' <summary>Builds the toolbar, fills the navigator and the look-ups and shows the first DSA, read-only.</summary>
+    Private Sub frmidbidsamast_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        moLdcommFunc.LD_DisableCloseButton(Me.Handle)
+        leRegionCode.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        leBranchCode.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        leCityMast.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        leStateMast.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        Me.Top = 0
+        Me.Left = 0
+        Try
+            moLDToolBar.LD_ToolBar(Me, brMainMenu, Bar1, New ArrayList From {"&Add$0", "&Edit$1", "&Delete$2", "&Save$3", "Ex&cel$4", "Sear&ch$5", "&Browse$6", "E&xit$7"})
+            FillDNFillDisplay()
+            FillComboBox()
+            If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0)(0).ToString)
+            moLdcommFunc.LD_EnableChange(Me, False)
+            For Each loItem As Object In brMainMenu.Items
+                loItem.enabled = loItem.name <> "Save"
+            Next
+            WaitForm.Instance("Loading...") = False
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    Private Sub FillDNFillDisplay()
+        Try
+            Dim lcErr As String = ""
+            moDataTable = LD_DataTable(" Select tblidbiDSA.cDsacode as cDsacode From tblidbiDSA tblidbiDSA Order by tblidbiDSA.cDsacode ", gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then
+                XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                Exit Sub
+            End If
+            If moDataTable.Rows.Count > 0 Then DNFillDisplay.DataSource = moDataTable.DefaultView
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Loads one DSA by code, with its region's and branch's names; no match leaves the form as it was.</summary>
+    Private Sub DisplayRecords(ByVal Lcstr As String)
+        Try
+            Dim lcErr As String = ""
+            Dim lcQuery As String = ""
+            If Lcstr = Nothing Then Exit Sub
+            lcQuery &= " Select tblidbiDSA.cDsacode as cDsacode, tblidbiDSA.cDsaname as cDsaname, tblidbiDSA.cRegioncode as CREGIONCODE, "
+            lcQuery &= " tblidbiregion.cRegionname as CREGIONNAME, tblidbiDSA.cBranchcode as CSBRCODE, tblidbisourcebr.cSbrname as CSBRNAME, "
+            lcQuery &= " tblidbiDSA.cAddress1 as cAddress1, tblidbiDSA.cAddress2 as cAddress2, tblidbiDSA.cAddress3 as cAddress3, tblidbiDSA.cCity as cCity, "
+            lcQuery &= " tblidbiDSA.cState as cState, tblidbiDSA.cPin as cPin, tblidbiDSA.cCountry as cCountry, tblidbiDSA.cPhonenumber as cPhonenumber, "
+            lcQuery &= " tblidbiDSA.cFaxnumber as cFaxnumber, tblidbiDSA.cMobilenumber as cMobilenumber, tblidbiDSA.cSendsms as cSendsms, "
+            lcQuery &= " tblidbiDSA.cEmailaddress as cEmailaddress, tblidbiDSA.cContactperson as cContactperson "
+            lcQuery &= " From tblidbiDSA tblidbiDSA, tblidbiregion tblidbiregion, tblidbisourcebr tblidbisourcebr "
+            lcQuery &= " Where tblidbiDSA.cRegioncode = tblidbiregion.cRegioncode(+) and tblidbiDSA.cBranchcode = tblidbisourcebr.cSbrcode(+) "
+            ' The program's data call takes no bind values (HO and Branch alike): the code's quotes are doubled.
+            lcQuery &= " and tblidbiDSA.cDsacode = '" & Lcstr.Trim.Replace("'", "''") & "' "
+            Dim dt As DataTable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            If dt.Rows.Count = 0 Then Exit Sub
+            ctxtDSACode.Text = Trim(dt(0).Item("cDsacode").ToString)
+            ctxtDSAName.Text = Trim(dt(0).Item("cDsaname").ToString)
+            leRegionCode.Text = Trim(dt(0).Item("CREGIONCODE").ToString)
+            ctxtRegionName.Text = Trim(dt(0).Item("CREGIONNAME").ToString)
+            leBranchCode.Text = Trim(dt(0).Item("CSBRCODE").ToString)
+            ctxtBranchName.Text = Trim(dt(0).Item("CSBRNAME").ToString)
+            ctxtAddress1.Text = Trim(dt(0).Item("cAddress1").ToString)
+            ctxtAddress2.Text = Trim(dt(0).Item("cAddress2").ToString)
+            ctxtAddress3.Text = Trim(dt(0).Item("cAddress3").ToString)
+            leCityMast.Text = Trim(dt(0).Item("cCity").ToString)
+            ctxtPinCode.Text = Trim(dt(0).Item("cPin").ToString)
+            leStateMast.Text = Trim(dt(0).Item("cState").ToString)
+            ctxtCountry.Text = Trim(dt(0).Item("cCountry").ToString)
+            ctxtPhonenumber.Text = Trim(dt(0).Item("cPhonenumber").ToString)
+            ctxtFaxnumber.Text = Trim(dt(0).Item("cFaxnumber").ToString)
+            ctxtMobileNumber.Text = Trim(dt(0).Item("cMobilenumber").ToString)
+            chkSendSMS.Checked = Trim(dt(0).Item("cSendsms").ToString) = "Y"
+            ctxtEmailID.Text = Trim(dt(0).Item("cEmailaddress").ToString)
+            ctxtContactPerson.Text = Trim(dt(0).Item("cContactperson").ToString)
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Raises the toolbar item's event by the item's name.</summary>
+    Private Sub BarManager_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brMainMenu.ItemClick
+        Try
+            Select Case e.Item.Name
+                Case "Add" : RaiseEvent frmAdd()
+                Case "Edit" : RaiseEvent frmEdit()
+                Case "Save" : RaiseEvent frmSave()
+                Case "Refresh" : RaiseEvent frmRefresh()
+                Case "Delete" : RaiseEvent frmDelete()
+                Case "Browse" : RaiseEvent frmBrowse()
+                Case "Find" : RaiseEvent frmFind()
+                Case "Exit" : RaiseEvent frmExit()
+                Case "Excel" : RaiseEvent frmExcel()
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Clears the form for a new DSA ("I"); Refresh, Exit and the navigator rest meanwhile.</summary>
+    Private Sub frmidbidsamast_frmAdd() Handles Me.frmAdd
+        moLdcommFunc.LD_ClearControls(Me)
+        mCucat = "I"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        DNFillDisplay.Enabled = False
+        ctxtRegionName.Enabled = False
+        ctxtBranchName.Enabled = False
+        ctxtDSACode.Focus()
+    End Sub
+
+    ''' <summary>Opens the browse list of DSAs and shows the one picked.</summary>
+    Private Sub frmidbidsamast_frmBrowse() Handles Me.frmBrowse
+        Dim loBrowse As New FrmCommonBrowse
+        Dim lcQuery As String = ""
+        lcQuery &= " Select tblidbiDSA.cDsacode as ""DSA Code"", tblidbiDSA.cDsaname as ""DSA Name"", tblidbiDSA.cRegioncode as ""Region Code"", "
+        lcQuery &= " tblidbiDSA.cBranchcode as ""Branch Code"", tblidbiDSA.cCity as ""City"", tblidbiDSA.cState as ""State"", tblidbiDSA.cPin as ""PinCode"" "
+        lcQuery &= " From tblidbiDSA tblidbiDSA Order by tblidbiDSA.cDsacode "
+        With loBrowse
+            .pcBrowFormCap = "Browse : NORBENO-DSA Master Details"
+            .pcColWidth = "100,200,100,100,150,150,100"
+            .pcBrowQuery = lcQuery
+            .pcBrowseInputString = "cDsacode"
+            .ShowDialog(Me)
+            If .pcBrowRetString = String.Empty Then Exit Sub
+            DisplayRecords(.pcBrowRetString)
+            DNFillDisplay.Position = .pnNetPosition
+        End With
+    End Sub
+End Class
+
+Partial Public Class frmidbiagentmast
+    Private Sub frmidbiagentmast_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not IsExiting Then e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' Joins the screen's handlers, which its pieces write without Handles clauses, to their events (toolbar, help
+    ''' key, checks as the user leaves a field), builds the toolbar, fills the navigator and the look-ups and shows
+    ''' the first agent, read-only.
+    ''' </summary>
+    Private Sub frmidbiagentmast_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        moLDToolBar = New LDToolBar
+        moDataTable = New DataTable
+        moLdcommFunc = New LDcommonFunctions
+        AddHandler frmDelete, AddressOf frmidbiagentmast_frmDelete
+        AddHandler frmEdit, AddressOf frmidbiagentmast_frmEdit
+        AddHandler frmExit, AddressOf frmidbiagentmast_frmExit
+        AddHandler frmRefresh, AddressOf frmidbiagentmast_frmRefresh
+        AddHandler frmSave, AddressOf frmidbiagentmast_frmSave
+        AddHandler frmFind, AddressOf frmidbiagentmast_frmFind
+        AddHandler frmExcel, AddressOf frmidbiagentmast_frmExcel
+        For Each loControl As Control In {ctxtAgentCode, leRegionCode, leCityCode, leBranchCode, leTeamLeaderDSTCode, leAgentCategoryCode, ctxtPANNumber, ctxtAddress1,
+                                         ctxtAddress2, ctxtAddress3, ctxtPinCode, leStateMast, ctxtCountry, ctxtPhonenumber, ctxtFaxnumber, ctxtMobileNumber, chkSendSMS,
+                                         ctxtEmailID, ctxtContactPerson, ctxtBankName, ctxtAccountNumber, ctxtBranchName, ctxtMICRCode, chkEmployee}
+            AddHandler loControl.KeyDown, AddressOf ctxtAgentCode_KeyDown
+        Next
+        AddHandler ctxtAgentCode.Leave, AddressOf ctxtAgentCode_Leave
+        AddHandler ctxtAgentName.Leave, AddressOf ctxtAgentName_Leave
+        AddHandler leRegionCode.Leave, AddressOf leRegionCode_Leave
+        AddHandler leRegionCode.LostFocus, AddressOf leRegionCode_LostFocus
+        AddHandler leCityCode.Leave, AddressOf leCityCode_Leave
+        AddHandler leCityCode.LostFocus, AddressOf leCityCode_LostFocus
+        AddHandler leBranchCode.Leave, AddressOf leBranchCode_Leave
+        AddHandler leBranchCode.LostFocus, AddressOf leBranchCode_LostFocus
+        AddHandler leTeamLeaderDSTCode.Leave, AddressOf leTeamLeaderDSTCode_Leave
+        AddHandler leTeamLeaderDSTCode.LostFocus, AddressOf leTeamLeaderDSTCode_LostFocus
+        AddHandler leAgentCategoryCode.Leave, AddressOf leAgentCategoryCode_Leave
+        AddHandler leAgentCategoryCode.LostFocus, AddressOf leAgentCategoryCode_LostFocus
+        AddHandler ctxtPinCode.Leave, AddressOf ctxtPinCode_Leave
+        AddHandler SizeChanged, AddressOf frmidbiagentmast_SizeChanged
+        AddHandler KeyDown, AddressOf frmidbiagentmast_KeyDown
+
+        moLdcommFunc.LD_DisableCloseButton(Me.Handle)
+        For Each loLookUp In {leRegionCode, leCityCode, leBranchCode, leTeamLeaderDSTCode, leAgentCategoryCode, leCityMast, leStateMast}
+            loLookUp.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        Next
+        Me.Top = 0
+        Me.Left = 0
+        Try
+            moLDToolBar.LD_ToolBar(Me, brMainMenu, Bar1, New ArrayList From {"&Add$0", "&Edit$1", "&Delete$2", "&Save$3", "Ex&cel$4", "Sear&ch$5", "&Browse$6", "E&xit$7"})
+            FillDNFillDisplay()
+            FillComboBox()
+            If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0)(0).ToString)
+            moLdcommFunc.LD_EnableChange(Me, False)
+            For Each loItem As Object In brMainMenu.Items
+                loItem.enabled = loItem.name <> "Save"
+            Next
+            WaitForm.Instance("Loading...") = False
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    Private Sub FillDNFillDisplay()
+        Try
+            Dim lcErr As String = ""
+            moDataTable = LD_DataTable(" Select tblidbiagent.cAgentcode as cAgentcode From tblidbiagent tblidbiagent Order by tblidbiagent.cAgentcode ", gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then
+                XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                Exit Sub
+            End If
+            If moDataTable.Rows.Count > 0 Then DNFillDisplay.DataSource = moDataTable.DefaultView
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Loads one agent by code, with the names of its region, city, branch, team leader and category.</summary>
+    Private Sub DisplayRecords(ByVal Lcstr As String)
+        Try
+            Dim lcErr As String = ""
+            Dim lcQuery As String = ""
+            If Lcstr = Nothing Then Exit Sub
+            lcQuery &= " Select tblidbiagent.cAgentcode as cAgentcode, tblidbiagent.cAgentname as cAgentname, tblidbiagent.cRegioncode as CREGIONCODE, "
+            lcQuery &= " tblidbiregion.cRegionname as CREGIONNAME, tblidbiagent.cCitycode as CCITYCODE, tblidbicity.cCityname as CCITYNAME, "
+            lcQuery &= " tblidbiagent.cBranchcode as CSBRCODE, tblidbisourcebr.cSbrname as CSBRNAME, tblidbiagent.cTeamleaderid as CTEAMLEADERAGENTCODE, "
+            lcQuery &= " tblidbiteamleaderagent.cTeamleaderagentname as CTEAMLEADERAGENTNAME, tblidbiagent.cAgentcatg as CAGENTCATGCODE, "
+            lcQuery &= " tblidbiagentcatg.cAgentcatgname as CAGENTCATGNAME, tblidbiagent.cPan as cPan, tblidbiagent.cAddress1 as cAddress1, "
+            lcQuery &= " tblidbiagent.cAddress2 as cAddress2, tblidbiagent.cAddress3 as cAddress3, tblidbiagent.cCity as cCity, tblidbiagent.cPin as cPin, "
+            lcQuery &= " tblidbiagent.cState as cState, tblidbiagent.cCountry as cCountry, tblidbiagent.cPhonenumber as cPhonenumber, "
+            lcQuery &= " tblidbiagent.cFaxnumber as cFaxnumber, tblidbiagent.cMobilenumber as cMobilenumber, tblidbiagent.cSendsms as cSendsms, "
+            lcQuery &= " tblidbiagent.cEmailaddress as cEmailaddress, tblidbiagent.cContactperson as cContactperson, tblidbiagent.cBankname as cBankname, "
+            lcQuery &= " tblidbiagent.cBankbranchname as cBankbranchname, tblidbiagent.cBankaccountno as cBankaccountno, "
+            lcQuery &= " tblidbiagent.cBankmicrcode as cBankmicrcode, tblidbiagent.cEmployee as cEmployee "
+            lcQuery &= " From tblidbiagent tblidbiagent, tblidbiregion tblidbiregion, tblidbicity tblidbicity, tblidbisourcebr tblidbisourcebr, "
+            lcQuery &= " tblidbiteamleaderagent tblidbiteamleaderagent, tblidbiagentcatg tblidbiagentcatg "
+            lcQuery &= " Where tblidbiagent.cRegioncode = tblidbiregion.cRegioncode(+) and tblidbiagent.cCitycode = tblidbicity.cCitycode(+) "
+            lcQuery &= " and tblidbiagent.cBranchcode = tblidbisourcebr.cSbrcode(+) and tblidbiagent.cTeamleaderid = tblidbiteamleaderagent.cTeamleaderagentcode(+) "
+            lcQuery &= " and tblidbiagent.cAgentcatg = tblidbiagentcatg.cAgentcatgcode(+) "
+            ' The program's data call takes no bind values (HO and Branch alike): the code's quotes are doubled.
+            lcQuery &= " and tblidbiagent.cAgentcode = '" & Lcstr.Trim.Replace("'", "''") & "' "
+            Dim dt As DataTable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            If dt.Rows.Count = 0 Then Exit Sub
+            ctxtAgentCode.Text = Trim(dt(0).Item("cAgentcode").ToString)
+            ctxtAgentName.Text = Trim(dt(0).Item("cAgentname").ToString)
+            leRegionCode.Text = Trim(dt(0).Item("CREGIONCODE").ToString)
+            ctxtNORBENORegionName.Text = Trim(dt(0).Item("CREGIONNAME").ToString)
+            leCityCode.Text = Trim(dt(0).Item("CCITYCODE").ToString)
+            ctxtNORBENOCityName.Text = Trim(dt(0).Item("CCITYNAME").ToString)
+            leBranchCode.Text = Trim(dt(0).Item("CSBRCODE").ToString)
+            ctxtNORBENOBarnchName.Text = Trim(dt(0).Item("CSBRNAME").ToString)
+            leTeamLeaderDSTCode.Text = Trim(dt(0).Item("CTEAMLEADERAGENTCODE").ToString)
+            ctxtTeamLeaderDSTName.Text = Trim(dt(0).Item("CTEAMLEADERAGENTNAME").ToString)
+            leAgentCategoryCode.Text = Trim(dt(0).Item("CAGENTCATGCODE").ToString)
+            ctxtAgentCategoryName.Text = Trim(dt(0).Item("CAGENTCATGNAME").ToString)
+            ctxtPANNumber.Text = Trim(dt(0).Item("cPan").ToString)
+            ctxtAddress1.Text = Trim(dt(0).Item("cAddress1").ToString)
+            ctxtAddress2.Text = Trim(dt(0).Item("cAddress2").ToString)
+            ctxtAddress3.Text = Trim(dt(0).Item("cAddress3").ToString)
+            leCityMast.Text = Trim(dt(0).Item("cCity").ToString)
+            ctxtPinCode.Text = Trim(dt(0).Item("cPin").ToString)
+            leStateMast.Text = Trim(dt(0).Item("cState").ToString)
+            ctxtCountry.Text = Trim(dt(0).Item("cCountry").ToString)
+            ctxtPhonenumber.Text = Trim(dt(0).Item("cPhonenumber").ToString)
+            ctxtFaxnumber.Text = Trim(dt(0).Item("cFaxnumber").ToString)
+            ctxtMobileNumber.Text = Trim(dt(0).Item("cMobilenumber").ToString)
+            chkSendSMS.Checked = Trim(dt(0).Item("cSendsms").ToString) = "Y"
+            ctxtEmailID.Text = Trim(dt(0).Item("cEmailaddress").ToString)
+            ctxtContactPerson.Text = Trim(dt(0).Item("cContactperson").ToString)
+            ctxtBankName.Text = Trim(dt(0).Item("cBankname").ToString)
+            ctxtBranchName.Text = Trim(dt(0).Item("cBankbranchname").ToString)
+            ctxtAccountNumber.Text = Trim(dt(0).Item("cBankaccountno").ToString)
+            ctxtMICRCode.Text = Trim(dt(0).Item("cBankmicrcode").ToString)
+            chkEmployee.Checked = Trim(dt(0).Item("cEmployee").ToString) = "Y"
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Raises the toolbar item's event by the item's name.</summary>
+    Private Sub BarManager_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brMainMenu.ItemClick
+        Try
+            Select Case e.Item.Name
+                Case "Add" : RaiseEvent frmAdd()
+                Case "Edit" : RaiseEvent frmEdit()
+                Case "Save" : RaiseEvent frmSave()
+                Case "Refresh" : RaiseEvent frmRefresh()
+                Case "Delete" : RaiseEvent frmDelete()
+                Case "Browse" : RaiseEvent frmBrowse()
+                Case "Find" : RaiseEvent frmFind()
+                Case "Exit" : RaiseEvent frmExit()
+                Case "Excel" : RaiseEvent frmExcel()
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Clears the form for a new agent ("I"); Refresh, Exit and the navigator rest meanwhile.</summary>
+    Private Sub frmidbiagentmast_frmAdd() Handles Me.frmAdd
+        moLdcommFunc.LD_ClearControls(Me)
+        mCucat = "I"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        DNFillDisplay.Enabled = False
+        ctxtAgentCode.Focus()
+    End Sub
+
+    ''' <summary>Opens the browse list of agents and shows the one picked.</summary>
+    Private Sub frmidbiagentmast_frmBrowse() Handles Me.frmBrowse
+        Dim loBrowse As New FrmCommonBrowse
+        Dim lcQuery As String = ""
+        lcQuery &= " Select tblidbiagent.cAgentcode as ""Agent Code"", tblidbiagent.cAgentname as ""Agent Name"", tblidbiagent.cRegioncode as ""Region Code"", "
+        lcQuery &= " tblidbiagent.cBranchcode as ""Branch Code"", tblidbiagent.cTeamleaderid as ""Team Leader"", tblidbiagent.cAgentcatg as ""Agent Category"", "
+        lcQuery &= " tblidbiagent.cPan as ""PAN"", tblidbiagent.cCity as ""City"", tblidbiagent.cState as ""State"" "
+        lcQuery &= " From tblidbiagent tblidbiagent Order by tblidbiagent.cAgentcode "
+        With loBrowse
+            .pcBrowFormCap = "Browse : NORBENO-Agent Master Details"
+            .pcColWidth = "100,200,100,100,100,100,100,150,150"
+            .pcBrowQuery = lcQuery
+            .pcBrowseInputString = "cAgentcode"
+            .ShowDialog(Me)
+            If .pcBrowRetString = String.Empty Then Exit Sub
+            DisplayRecords(.pcBrowRetString)
+            DNFillDisplay.Position = .pnNetPosition
+        End With
+    End Sub
+End Class
