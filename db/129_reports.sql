@@ -340,3 +340,15 @@ CREATE TABLE IF NOT EXISTS zensatro.tblclcdddetailsaudit (ncommonclientnumber nu
 INSERT INTO zensatro.tblclcdddetailsaudit (ncommonclientnumber, oldcpannumber, newcpannumber, oldcrisktype,
     newcrisktype, olddaccountopendon, newdaccountopendon, dmoddate, cusername, cmachineip) VALUES
 (1, 'ABCPR1234K', 'ABCPR1234K', 'LOW', 'HIGH', now(), now(), now(), 'CCMADMIN', '127.0.0.1');
+
+-- The L&D audit trail report (frmAuditLDTrailReports) reads the audits of its dates from the view vw_tbl_Audit: each
+-- audit's number, title, start and end, operator and remarks (and the account it concerns).
+CREATE TABLE IF NOT EXISTS zensatro.tbl_audit (auditseqno numeric, audittitle varchar(200), auditstartdate date,
+    auditstarttime varchar(8), auditenddate date, auditendtime varchar(8), auditoperatorid varchar(30),
+    auditoperatorname varchar(100), auditremarks varchar(4000), aaccountcode varchar(30));
+CREATE OR REPLACE VIEW zensatro.vw_tbl_audit AS SELECT * FROM zensatro.tbl_audit;
+INSERT INTO zensatro.tbl_audit VALUES
+(1, 'CLIENT BROKERAGE', DATE '2026-01-05', '10:00:00', DATE '2026-01-05', '10:20:00', 'CCMADMIN', 'CCM ADMINISTRATOR',
+ 'Carry forward brokerage checked', 'C0001'),
+(2, 'CLIENT BROKERAGE', DATE '2026-01-06', '11:00:00', DATE '2026-01-06', '11:05:00', 'OPERATOR1', 'OPERATOR ONE',
+ 'Delivery brokerage checked', 'C0002');

@@ -13,7 +13,7 @@ Partial Public Class frmAuditLDTrailReports
     Inherits DevExpress.XtraEditors.XtraForm
 
 #Region "Vars"
-    Dim cMyCommonFunctions As LDcommonFunctions
+    Dim cMyCommonFunctions As New LDcommonFunctions
 #End Region
 
     Dim blnUserClose As Boolean

@@ -8,7 +8,12 @@ Imports DevExpress.XtraGrid.Design
 Partial Public Class frmAuditLDTrailReports
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private gridAppearances As DevExpress.XtraGrid.Design.XAppearances
+    ' The form's appearances (muXAppearances), which the designer piece creates and the print and style routines read.
+    Private ReadOnly Property gridAppearances As DevExpress.XtraGrid.Design.XAppearances
+        Get
+            Return muXAppearances
+        End Get
+    End Property
 
 #Region "Form events"
     Private Sub cmdPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdPrint.Click

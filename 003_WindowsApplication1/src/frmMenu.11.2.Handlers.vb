@@ -201,13 +201,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnuldclbrokaudittrailrpt_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokaudittrailrpt.ItemClick
-        Call MainformDisplay()
-        frmAuditLDTrailReports.MdiParent = Me
-        frmAuditLDTrailReports.Show()
-        mnuldclbrokaudittrailrpt.Enabled = False
-    End Sub
-
     Private Sub mnuPOAExport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPOAExport.ItemClick
         Dim lcmenuname As String = "ExportPOA"
         Dim lcformName As String = "Export POA Details"

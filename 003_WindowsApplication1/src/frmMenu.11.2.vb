@@ -402,4 +402,11 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuldclbrokaudittrailrpt_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokaudittrailrpt.ItemClick
+        Call MainformDisplay()
+        frmAuditLDTrailReports.MdiParent = Me
+        frmAuditLDTrailReports.Show()
+        mnuldclbrokaudittrailrpt.Enabled = False
+    End Sub
+
 End Class

@@ -11,6 +11,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property Workbooks As Workbooks
         Public ReadOnly Property ActiveWindow As New Window
         Public Property Visible As Boolean
+        Public Property DisplayFullScreen As Boolean
 
         Public Sub New()
             Workbooks = New Workbooks()

@@ -31,6 +31,14 @@ Namespace Microsoft.Office.Interop.Excel
         xlWorkbookNormal = -4143
     End Enum
 
+    Public Enum XlVAlign
+        xlVAlignCenter = -4108
+    End Enum
+
+    Public Enum XlHAlign
+        xlHAlignCenter = -4108
+    End Enum
+
     Public Enum Constants
         xlBoth = 1
         xlCenter = -4108

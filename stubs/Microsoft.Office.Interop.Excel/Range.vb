@@ -56,7 +56,8 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Borders(Index As XlBordersIndex) As Border
+        ' Borders without an index stands for the range's borders as a whole.
+        Public ReadOnly Property Borders(Optional Index As XlBordersIndex = 0) As Border
             Get
                 If Not _borders.ContainsKey(Index) Then _borders(Index) = New Border
                 Return _borders(Index)
@@ -123,7 +124,7 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public Function Insert(Optional Shift As Object = Nothing) As Object
+        Public Function Insert(Optional Shift As Object = Nothing, Optional CopyOrigin As Object = Nothing) As Object
             Sheet.ShiftDown(Row1, Col1, Row2, Col2)
             Return True
         End Function
@@ -149,6 +150,12 @@ Namespace Microsoft.Office.Interop.Excel
             Return True
         End Function
 
+        ' Merge marks the range as merged (Across: each row on its own); its cells keep their values.
+        Public Property MergeCells As Object
+        Public Sub Merge(Optional Across As Object = Nothing)
+            MergeCells = True
+        End Sub
+
     End Class
 
     ' Stand-in for Excel's Font: holds what is set.
@@ -158,12 +165,14 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property Bold As Object
         Public Property Color As Object
         Public Property ColorIndex As Object
+        Public Property FontStyle As Object
     End Class
 
     ' Stand-in for Excel's Interior: holds the fill colour and pattern.
     Public Class Interior
         Public Property Color As Object
         Public Property Pattern As Object
+        Public Property ColorIndex As Object
     End Class
 
     ' Stand-in for Excel's Border: holds the line's style, weight and colour.

@@ -100,6 +100,45 @@ Namespace Microsoft.Office.Interop.Excel
             If Owner IsNot Nothing Then Owner.Remove(Me)
         End Sub
 
+        ' The workbook's macro project: its sheet's code module holds the lines added to it.
+        Public ReadOnly Property VBProject As New VBProject
+
+    End Class
+
+    ' Stand-in for the workbook's VBA project: one component (the sheet's) with its code module.
+    Public Class VBProject
+        Public ReadOnly Property VBComponents As New VBComponents
+    End Class
+
+    ' The project's components, counted from 1 as Excel does.
+    Public Class VBComponents
+        Private ReadOnly _items As New List(Of VBComponent) From {New VBComponent}
+        Default Public ReadOnly Property Item(Index As Object) As VBComponent
+            Get
+                Return _items(CInt(Index) - 1)
+            End Get
+        End Property
+    End Class
+
+    Public Class VBComponent
+        Public ReadOnly Property CodeModule As New CodeModule
+    End Class
+
+    ' Holds the module's code lines: AddFromString appends a text's lines, DeleteLines removes Count lines from
+    ' StartLine (both counted from 1).
+    Public Class CodeModule
+        Private ReadOnly _lines As New List(Of String)
+        Public Sub AddFromString(Text As String)
+            _lines.AddRange(Text.Split({vbCrLf, vbLf}, StringSplitOptions.None))
+        End Sub
+        Public Sub DeleteLines(StartLine As Integer, Optional Count As Integer = 1)
+            _lines.RemoveRange(StartLine - 1, Count)
+        End Sub
+        Public ReadOnly Property CountOfLines As Integer
+            Get
+                Return _lines.Count
+            End Get
+        End Property
     End Class
 
 End Namespace

@@ -231,6 +231,7 @@ Public Class ReportsTests
     <InlineData("mnuldclbrokreport", GetType(WindowsApplication1.frmAuditLDReports))>
     <InlineData("mnuPCRReports", GetType(WindowsApplication1.frmPCRReports))>
     <InlineData("mnudailyDataVerify", GetType(WindowsApplication1.FrmDailyDataVerify))>
+    <InlineData("mnuldclbrokaudittrailrpt", GetType(WindowsApplication1.frmAuditLDTrailReports))>
     Public Sub ReportScreenOpensForItsMenuItem(item As String, screen As Type)
         Using menu = LoggedInMenu()
             Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
@@ -297,6 +298,29 @@ Public Class ReportsTests
             Assert.Equal("Call Confirm", mis.GetRowCellValue(1, "CallStatus"))
             ' Export shows the rows in the spreadsheet window.
             Assert.Contains(ShownRows(Sub() Toolbar(screen, "Export", "BarManagerRptAll")), Function(l) l.Contains("PCR0002") AndAlso l.Contains("VIKRAM DESAI"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LdAuditTrailListsTheAuditsOfItsDatesAndPrintsThem()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmAuditLDTrailReports)(menu, "mnuldclbrokaudittrailrpt")
+            ' One day (db/129 seeds an audit on 5 and one on 6 January 2026): Refresh lists that day's audit.
+            CType(Member(screen, "dtxtDatefrom"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2026, 1, 5)
+            CType(Member(screen, "dtxtDateTo"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2026, 1, 5)
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
+            Dim grid = CType(Member(screen, "grvwAuditBankDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal(1, grid.RowCount)
+            Assert.Equal("CCMADMIN", grid.GetRowCellValue(0, "auditoperatorid"))
+            Assert.Equal("Carry forward brokerage checked", grid.GetRowCellValue(0, "auditremarks"))
+            ' Print previews the rows through RptCyteVoAudit.
+            Assert.Contains(ShownRows(Sub() Run(screen, "cmdPrint_Click", screen, EventArgs.Empty)), Function(l) l.Contains("Carry forward brokerage checked"))
+            ' A day without audits says so.
+            CType(Member(screen, "dtxtDatefrom"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2026, 1, 7)
+            CType(Member(screen, "dtxtDateTo"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2026, 1, 7)
+            Assert.Equal({"Audit Bank Details"}, LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
+            ' Exit asks before it closes the screen.
+            Assert.Single(LoginTests.Answering(Sub() CType(Member(screen, "cmdExit"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
         End Using
     End Sub
 End Class
