@@ -47,13 +47,6 @@ Partial Public Class frmMenu
         mnuCddModification.Enabled = False
     End Sub
 
-    Private Sub mnuDatamissmatchReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDatamissmatchReport.ItemClick
-        FrmDatamismatchReport.MdiParent = Me
-        FrmDatamismatchReport.Show()
-        mnuDatamissmatchReport.Enabled = False
-
-    End Sub
-
     Private Sub mnuAccountMerging_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAccountMerging.ItemClick
         Dim pnAction As String = "modifyaccount"
         Dim pnReason As String = ""

@@ -128,4 +128,11 @@ Partial Public Class frmMenu
         MnuNACHRegEntry.Enabled = False
     End Sub
 
+    Private Sub mnuDatamissmatchReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDatamissmatchReport.ItemClick
+        FrmDatamismatchReport.MdiParent = Me
+        FrmDatamismatchReport.Show()
+        mnuDatamissmatchReport.Enabled = False
+
+    End Sub
+
 End Class

@@ -434,6 +434,21 @@ Namespace DevExpress.XtraGrid.Columns
         Public Overrides Function ToString() As String
             Return GetCaption
         End Function
+
+        Private _filterInfo As New ColumnFilterInfo
+        ''' <summary>The column's filter: setting it filters its view by every column's filter together.</summary>
+        Public Property FilterInfo As ColumnFilterInfo
+            Get
+                Return _filterInfo
+            End Get
+            Set(value As ColumnFilterInfo)
+                _filterInfo = If(value, New ColumnFilterInfo)
+                If View IsNot Nothing Then
+                    View.ActiveFilterString = String.Join(" AND ", View.Columns.Cast(Of GridColumn)().
+                        Where(Function(c) c.FilterInfo.FilterString <> "").Select(Function(c) "(" & c.FilterInfo.FilterString & ")"))
+                End If
+            End Set
+        End Property
     End Class
 
     Public Class GridColumnCollection

@@ -1247,6 +1247,7 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         FilterPanel
         VScrollBar
         HScrollBar
+        ColumnFilterButton
     End Enum
 
     ''' <summary>What is under a point of a grid view.</summary>

@@ -375,6 +375,10 @@ Namespace DevExpress.XtraPrinting
         Public Property ExportMode As XlsxExportMode
     End Class
 
+    ''' <summary>The spreadsheet export's options (the grid's export writes its rows as they are shown).</summary>
+    Public Class XlsExportOptionsEx
+    End Class
+
     ''' <summary>The texts of a page header or footer.</summary>
     Public Class PageArea
         Public ReadOnly Property Content As New List(Of String)

@@ -323,4 +323,21 @@ Public Class ReportsTests
             Assert.Single(LoginTests.Answering(Sub() CType(Member(screen, "cmdExit"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DataMismatchReportOpensAndLoadsNoComparisonWithoutASubtype()
+        Using menu = LoggedInMenu()
+            Dim shown = LoginTests.Answering(Sub() CType(Member(menu, "mnuDatamissmatchReport"), DevExpress.XtraBars.BarItem).PerformClick())
+            Application.DoEvents()
+            Dim screen = menu.MdiChildren.OfType(Of WindowsApplication1.FrmDatamismatchReport)().Last()
+            Assert.True(screen.Visible)
+            ' Its subtype list's query (ld_oauth_token, ldmast) is cut short in the file, so the load says so once.
+            Assert.Single(shown)
+            ' Show with no subtype ticked loads no comparison; Close asks first.
+            Dim tabs = CType(Member(screen, "tabMismatchdata"), DevExpress.XtraTab.XtraTabControl)
+            Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Show", "BarManagerRptAll")))
+            Assert.Equal(0, tabs.TabPages.Count)
+            Assert.Single(LoginTests.Answering(Sub() Toolbar(screen, "Close", "BarManagerRptAll")))
+        End Using
+    End Sub
 End Class
