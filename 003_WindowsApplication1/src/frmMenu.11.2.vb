@@ -402,6 +402,13 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuldclbrokaudittrailrpt_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokaudittrailrpt.ItemClick
+        Call MainformDisplay()
+        frmAuditLDTrailReports.MdiParent = Me
+        frmAuditLDTrailReports.Show()
+        mnuldclbrokaudittrailrpt.Enabled = False
+    End Sub
+
     Private Sub mnuIpandBranchMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIpandBranchMaster.ItemClick
         Dim lcmenuname As String = "LDCtclIPBranch"
         Dim lcformName As String = ""
