@@ -32,12 +32,17 @@ Public Class frmQuickSearch
         Controls.Add(ctxtSearch)
     End Sub
 
+    Private moClients As DataTable
+
     Private Sub ctxtSearch_TextChanged(sender As Object, e As EventArgs) Handles ctxtSearch.TextChanged
         Dim lcError As String = ""
-        Dim lcText As String = ctxtSearch.Text.Trim.ToUpper.Replace("'", "''")
-        grdClients.DataSource = LD_DataTable("Select cclientcode, cclientname, ncommonclientnumber From tblclmast" &
-            " Where upper(cclientcode) like '%" & lcText & "%' or upper(cclientname) like '%" & lcText & "%'" &
-            " Order by cclientcode", gcUserId, gcUserPass, gcDataString(0), lcError)
+        Dim lcText As String = ctxtSearch.Text.Trim.ToUpper
+        If moClients Is Nothing Then moClients = LD_DataTable("Select cclientcode, cclientname, ncommonclientnumber From tblclmast Order by cclientcode", gcUserId, gcUserPass, gcDataString(0), lcError)
+        Dim loFound As DataTable = moClients.Clone
+        For Each loRow As DataRow In moClients.Rows
+            If loRow("cclientcode").ToString.ToUpper.Contains(lcText) OrElse loRow("cclientname").ToString.ToUpper.Contains(lcText) Then loFound.ImportRow(loRow)
+        Next
+        grdClients.DataSource = loFound
     End Sub
 
     Private Sub grdClients_KeyDown(sender As Object, e As KeyEventArgs) Handles grdClients.KeyDown

@@ -144,13 +144,6 @@ Friend NotInheritable Class Globals
     End Property
 End Class
 
-''' <summary>The quick search (F10) that the client master and other screens open: this program's common search
-''' under the name they use; mcloption is the kind of record the caller searches for.</summary>
-Friend Class frmQuickSearch
-    Inherits frmCommonSearch
-    Friend mcloption As String = ""
-End Class
-
 ''' <summary>The other program's connection settings that the depository and link look-ups read.</summary>
 Friend NotInheritable Class myPublic
     Friend Shared gsdbmsKey As Integer
