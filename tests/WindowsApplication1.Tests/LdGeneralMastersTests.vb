@@ -364,7 +364,10 @@ Public Class LdGeneralMastersTests
                                                                                     bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = name).PerformClick()
                                                                                     Application.DoEvents()
                                                                                 End Sub)
-            ' Add (through its role check) opens a new account for the firms to be chosen; Save wants the firm first.
+            ' Exit asks first (No keeps the screen); Add (through its role check) opens a new account for the firms to be
+            ' chosen; Save wants the firm first.
+            Assert.Contains(press("Exit", "No"), Function(m) m.Contains("Do You Want To Exit"))
+            Assert.False(screen.IsDisposed)
             press("Add", "OK")
             Assert.True(CType(Field(screen, "ccboFirmnumber"), Control).Visible)
             Assert.Contains(press("Save", "OK"), Function(m) m.Contains("Firm number not be left blank"))
