@@ -8,10 +8,14 @@ Public Class LdGeneralMastersTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static
 
     ''' <summary>Logs in as frmLogin does and gives frmMenu, the default instance the screens name.</summary>
-    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            Assert.Empty(LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()))
+            Assert.Empty(LoginTests.Answering(Sub()
+                                                  ok = login.OnLoginLoad()
+                                                  If branch Then Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 1)
+                                                  ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                              End Sub))
             Assert.True(ok)
         End Using
         Dim forms = Program.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Any).GetValue(Nothing)
@@ -377,5 +381,41 @@ Public Class LdGeneralMastersTests
             Next
             item.Enabled = True
         End Try
+    End Sub
+
+    ' On a Branch login the zonal master saves and deletes a zone through the service's host.
+    <Fact>
+    Public Sub ZonalMasterSavesAndDeletesThroughTheServiceOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim menu As WindowsApplication1.frmMenu = Nothing
+            Dim item As DevExpress.XtraBars.BarItem = Nothing
+            Try
+                menu = LoggedInMenu(branch:=True)
+                item = menu.GetType().GetProperty("mnuldzonal", Any).GetValue(menu)
+                Replying("OK", Sub()
+                                   item.PerformClick()
+                                   Application.DoEvents()
+                               End Sub)
+                Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLDZonalmaster")
+                Click(screen, "Add", "OK")
+                Field(screen, "chkCboEditFirmNo").EditValue = "1"
+                Field(screen, "ctxtZonalCode").Text = "BRZON"
+                Field(screen, "ctxtZonalName").Text = "Branch Zone"
+                Assert.Contains("ZENSATRO - Ld Zonal Master: Saved Successfully.", Click(screen, "Save", "Yes"))
+                Dim grid = Rows(Field(screen, "grConAllData"))
+                Replying("OK", Sub() Field(screen, "grVWAllData").FocusedRowHandle = grid.Rows.IndexOf(grid.Select("Code = 'BRZON'").Single()))
+                Assert.Contains("ZENSATRO - Ld Zonal Master: Deleted Successfully.", Click(screen, "Delete", "Yes"))
+                Assert.Empty(Rows(Field(screen, "grConAllData")).Select("Code = 'BRZON'"))
+            Finally
+                Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If menu IsNot Nothing Then
+                    For Each f In menu.MdiChildren
+                        f.Dispose()
+                    Next
+                End If
+                If item IsNot Nothing Then item.Enabled = True
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
     End Sub
 End Class
