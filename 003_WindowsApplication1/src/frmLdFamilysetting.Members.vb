@@ -253,7 +253,6 @@ Partial Public Class frmLdFamilysetting
     Private gstrCommon As String = ""
     Private gsref As String = ""
     Private gsSQL As String = ""
-    Private gssql2 As String = ""
     Private strFilterText As String = ""
     Private psSearchParm As String = ""
     Private psSearchCondi As String = ""
