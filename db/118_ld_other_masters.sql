@@ -413,3 +413,36 @@ BEGIN
     oresult := '01Unknown action ' || coalesce(icuact, '');
   END IF;
 END $$;
+
+-- Slip Book Details: a book's slip range (start, end, slips used) by depository flag, book type, book number and
+-- exchange, one row per firm it is kept for; one seeded book, which the screen opens on.
+CREATE TABLE IF NOT EXISTS zensatro.tblslipbook (
+    cfirmnumber varchar(10), cbooktype varchar(20), cslipbook varchar(40), nbooknumber numeric, nstartslipnumber numeric,
+    nendslipnumber numeric, nentriesallowed numeric, nused numeric, ntotalpages numeric, cexchcode varchar(10)
+);
+INSERT INTO zensatro.tblslipbook VALUES ('1', 'Y', 'DEPOSIT BOOK', 1, 1, 100, 1, 0, 0, 'NSE');
+CREATE OR REPLACE PROCEDURE zensatro.sp_ldslipbookdetails(OUT oresult varchar, IN icfirmnumber varchar, IN icbooktype varchar,
+    IN icslipbook varchar, IN inbooknumber numeric, IN instartslipnumber numeric, IN inendslipnumber numeric,
+    IN inentriesallowed numeric, IN inused numeric, IN intotalpages numeric, IN icexchcode varchar, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    INSERT INTO zensatro.tblslipbook
+      SELECT f, icbooktype, icslipbook, inbooknumber, instartslipnumber, inendslipnumber, inentriesallowed, inused, intotalpages, icexchcode
+        FROM zensatro.ld_firmlist(icfirmnumber) f;
+    oresult := '99Slip Book Saved';
+  ELSIF icuact = 'U' THEN
+    UPDATE zensatro.tblslipbook SET nstartslipnumber = instartslipnumber, nendslipnumber = inendslipnumber,
+           nentriesallowed = inentriesallowed, nused = inused
+     WHERE cbooktype = icbooktype AND cslipbook = icslipbook AND nbooknumber = inbooknumber AND cexchcode = icexchcode
+       AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99Slip Book Updated';
+  ELSIF icuact = 'D' THEN
+    DELETE FROM zensatro.tblslipbook
+     WHERE cbooktype = icbooktype AND cslipbook = icslipbook AND nbooknumber = inbooknumber AND cexchcode = icexchcode
+       AND (coalesce(icfirmnumber, '') = '' OR cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber)));
+    oresult := '99Slip Book Deleted';
+  ELSE
+    oresult := 'Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;

@@ -158,7 +158,7 @@ Partial Public Class FrmLDSlipBookDetails
             ' These names are the same strings LDBarManager_ItemClick compares e.Item.Name
             ' against, so renaming one means renaming the other.
             objToolbar.LD_ToolBar(Me, Me.LDBarManager, Me.Bar1, arlPermissionList)
-            objToolbar.LD_EnableDisableToolBar(Me.LDBarManager, "New")
+            objToolbar.LD_EnableDisableToolBar(Me.LDBarManager, "Save")
             objLDFunctions.LD_EnableChange(Me, False)
             LoadDepository()
             ' Must run before LoadData and LoadRemaingBookNumbers, which read dt.

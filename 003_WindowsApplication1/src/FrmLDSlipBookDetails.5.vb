@@ -27,6 +27,7 @@ Partial Public Class FrmLDSlipBookDetails
     Public Sub New()
         WaitForm.Instance("Loading...", Me) = True
         InitializeComponent()
+        JoinSlipBookPieces()
     End Sub
 #Region "Private Sub GetAllFirmNumber()"
     Private Sub GetAllFirmNumber()

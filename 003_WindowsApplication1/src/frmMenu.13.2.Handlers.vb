@@ -312,11 +312,4 @@ Partial Public Class frmMenu
         mnuLDPledgeeMast.Enabled = False
     End Sub
 
-    Private Sub mnuSlipBookDetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSlipBookDetails.ItemClick
-        MainformDisplay()
-        FrmLDSlipBookDetails.MdiParent = Me
-        FrmLDSlipBookDetails.Show()
-        mnuSlipBookDetails.Enabled = False
-    End Sub
-
 End Class

@@ -1295,6 +1295,8 @@ Namespace DevExpress.XtraLayout
         Public ReadOnly Property ControlReadOnly As New AppearanceObject
         Public ReadOnly Property DisabledLayoutItem As New AppearanceObject
         Public ReadOnly Property DisabledLayoutGroupCaption As New AppearanceObject
+        Public ReadOnly Property ControlDropDown As New AppearanceObject
+        Public ReadOnly Property ControlDropDownHeader As New AppearanceObject
     End Class
 
     Public Class LayoutControl

@@ -778,6 +778,17 @@ Namespace DevExpress.XtraEditors
             AddHandler list.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter AndAlso list.SelectedIndex >= 0 Then ClosePopup(list.SelectedItem, True)
             Return list
         End Function
+
+        ''' <summary>Text set by code is the value at once, as typed text is when the box is left.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+                If Not TakesTextWhileTyping Then CommitText()
+            End Set
+        End Property
     End Class
 
     Public Class ImageComboBoxEdit

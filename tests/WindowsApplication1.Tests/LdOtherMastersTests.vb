@@ -122,7 +122,7 @@ Public Class LdOtherMastersTests
             f.Dispose()
         Next
         For Each item In {"mnuLdCategoryMaster", "mnuLdChequeBookMaster", "mnuCommoditymaster", "mnuLDcustodianmast", "mnuldPrefixNumbermast",
-                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup", "mnuLdEmployerMaster", "mnuLDISINMaster", "mnuProspectiveClientMast"}
+                          "mnuLDRiskProfileMaster", "mnuAMLMasterProfile", "mnuLdFiiIcXlsFieldMaster", "mnuOpeningBalance", "mnuLdInvestorGroup", "mnuLdEmployerMaster", "mnuLDISINMaster", "mnuProspectiveClientMast", "mnuSlipBookDetails"}
             CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
         Next
     End Sub
@@ -586,6 +586,62 @@ Public Class LdOtherMastersTests
             Assert.False(CType(Member(menu, "mnuLDISINMaster"), DevExpress.XtraBars.BarItem).Enabled)
             Dim closing = Toolbar(bar, "Close", "Yes")
             Assert.True(screen.IsDisposed AndAlso CType(Member(menu, "mnuLDISINMaster"), DevExpress.XtraBars.BarItem).Enabled, String.Join(" | ", shown) & " || " & String.Join(" | ", closing))
+        Finally
+            CloseAll(menu)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SlipBookDetailsAddsModifiesFindsExportsAndDeletesABookForTwoFirms()
+        Dim menu = LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Open(menu, "mnuSlipBookDetails", shown)
+            Assert.True(screen.GetType().Name = "FrmLDSlipBookDetails" AndAlso shown.Count = 0, String.Join(" | ", shown))
+            Assert.Equal("DEPOSIT BOOK", Member(screen, "CmbBookType").Text)
+            Toolbar(screen, "LDBarManager", "New")
+            Member(screen, "CmbFirmNumber").EditValue = "1, 2"
+            Member(screen, "leexchange").EditValue = "BSE"
+            Member(screen, "CmbDepository").EditValue = "N"
+            Member(screen, "CmbBookType").EditValue = "BA SLIP BOOK"
+            Member(screen, "cTxtBookNumber").Text = "7"
+            Member(screen, "cTxtStartNumber").Text = "100"
+            Member(screen, "cTxtEndNumber").Text = "120"
+            Member(screen, "cTxtEntriesAllowed").Text = "5"
+            Member(screen, "cTxtSlipBookUsed").Text = "25"
+            ' The end number is below the start plus the slips used: the screen's own message, nothing saved.
+            Assert.Contains(Toolbar(screen, "LDBarManager", "Save", "Yes", "OK"), Function(m) m.EndsWith("End Slip Number Problem"))
+            Member(screen, "cTxtEndNumber").Text = "200"
+            Dim saved = Toolbar(screen, "LDBarManager", "Save", "Yes", "OK")
+            Assert.True(2L = CLng(Scalar("select count(*) from tblslipbook where cfirmnumber in ('1', '2') and cbooktype = 'N' and cslipbook = 'BA SLIP BOOK' and nbooknumber = 7 and nendslipnumber = 200 and cexchcode = 'BSE'")), String.Join(" | ", saved))
+
+            Toolbar(screen, "LDBarManager", "Modify")
+            Member(screen, "cTxtEndNumber").Text = "300"
+            saved = Toolbar(screen, "LDBarManager", "Save", "Yes", "OK")
+            Assert.True(2L = CLng(Scalar("select count(*) from tblslipbook where cslipbook = 'BA SLIP BOOK' and nendslipnumber = 300")), String.Join(" | ", saved))
+
+            ' A second book; the first one's row in the grid finds it again (the list of its firms that the row also asks
+            ' for is the hidden string table's query, which stops).
+            Toolbar(screen, "LDBarManager", "New")
+            Member(screen, "CmbFirmNumber").EditValue = "1"
+            Member(screen, "leexchange").EditValue = "NSE"
+            Member(screen, "CmbDepository").EditValue = "N"
+            Member(screen, "CmbBookType").EditValue = "SPEED POST BOOK"
+            Member(screen, "cTxtBookNumber").Text = "8"
+            Member(screen, "cTxtStartNumber").Text = "1"
+            Member(screen, "cTxtEndNumber").Text = "50"
+            Member(screen, "cTxtEntriesAllowed").Text = "1"
+            Member(screen, "cTxtSlipBookUsed").Text = "0"
+            saved = Toolbar(screen, "LDBarManager", "Save", "Yes", "OK")
+            Assert.True(1L = CLng(Scalar("select count(*) from tblslipbook where cslipbook = 'SPEED POST BOOK' and nbooknumber = 8")), String.Join(" | ", saved))
+            Dim books As DevExpress.XtraGrid.Views.Grid.GridView = Member(screen, "grVwSlipBookDetails")
+            Answering(Sub() books.FocusedRowHandle = Enumerable.Range(1, books.RowCount - 1).First(Function(r) CStr(books.GetRowCellValue(r, "Slip Book")) = "BA SLIP BOOK"), "OK")
+            Assert.Equal("7", Member(screen, "cTxtBookNumber").Text)
+            Assert.Equal("300", Member(screen, "cTxtEndNumber").Text)
+            Assert.Contains("BA SLIP BOOK", Toolbar(screen, "LDBarManager", "Print"))
+
+            Dim deleted = Toolbar(screen, "LDBarManager", "Delete", "Yes", "OK")
+            Assert.True(0L = CLng(Scalar("select count(*) from tblslipbook where cslipbook = 'BA SLIP BOOK'")) AndAlso 1L = CLng(Scalar("select count(*) from tblslipbook where cslipbook = 'SPEED POST BOOK'")), String.Join(" | ", deleted))
         Finally
             CloseAll(menu)
         End Try
