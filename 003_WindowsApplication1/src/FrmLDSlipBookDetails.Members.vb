@@ -60,6 +60,8 @@ Partial Public Class FrmLDSlipBookDetails
         CLSLDMASTERDETAILS = New TORVEDOR.clsLdmasterdetails
         mLdmasterdetails = CLSLDMASTERDETAILS
         objBkDetails = CLSLDMASTERDETAILS
+        ' The navigator's buttons (.3) read the books as the grid lists them.
+        AddHandler grConSlipBook.DataSourceChanged, Sub() dtAllDetails = TryCast(grConSlipBook.DataSource, DataTable)
     End Sub
 
     ' The look-ups the fields choose from: the exchanges and the firms.

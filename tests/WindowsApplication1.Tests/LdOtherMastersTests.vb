@@ -592,7 +592,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub SlipBookDetailsAddsModifiesFindsExportsAndDeletesABookForTwoFirms()
+    Public Sub SlipBookDetailsAddsModifiesBrowsesFindsExportsAndDeletesABookForTwoFirms()
         Dim menu = LoggedInMenu()
         Try
             Dim shown As List(Of String) = Nothing
@@ -634,6 +634,11 @@ Public Class LdOtherMastersTests
             Member(screen, "cTxtSlipBookUsed").Text = "0"
             saved = Toolbar(screen, "LDBarManager", "Save", "Yes", "OK")
             Assert.True(1L = CLng(Scalar("select count(*) from tblslipbook where cslipbook = 'SPEED POST BOOK' and nbooknumber = 8")), String.Join(" | ", saved))
+            ' The navigator's first button shows the first book.
+            Dim navigator As Control = Member(screen, "dnFillDisplay")
+            Dim first = navigator.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of Button)()).First(Function(b) b.Text = "|<")
+            Answering(Sub() first.PerformClick(), "OK")
+            Assert.Equal("DEPOSIT BOOK", Member(screen, "CmbBookType").Text)
             Dim books As DevExpress.XtraGrid.Views.Grid.GridView = Member(screen, "grVwSlipBookDetails")
             Answering(Sub() books.FocusedRowHandle = Enumerable.Range(1, books.RowCount - 1).First(Function(r) CStr(books.GetRowCellValue(r, "Slip Book")) = "BA SLIP BOOK"), "OK")
             Assert.Equal("7", Member(screen, "cTxtBookNumber").Text)
