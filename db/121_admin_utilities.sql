@@ -578,3 +578,42 @@ BEGIN
   EXECUTE 'UPDATE zensatro.tblparameter SET ' || substr(lcset, 3);
   oresult := '2BParameter details saved successfully';
 END $$;
+
+-- Send SMS's sending: the default firm's SMS provider (tblsetupparameters@cmldlink, which db/116 makes without it);
+-- the screen sends through provider 5 (SMS Setting adds it; its link names the gateway); the inwarded clients that
+-- it lists with the opened ones (tblclientinward, as db/129 makes it, with the columns it reads); each sent message's
+-- log (tblsmsdetails), which PK_SMSDETAIL.SP_SMSLOG writes (dd/Mon/yyyy dates).
+CREATE TABLE IF NOT EXISTS zensatro.tblclientinward (cclientcode varchar(4000));
+ALTER TABLE zensatro.tblclientinward ADD COLUMN IF NOT EXISTS nserialno numeric,
+    ADD COLUMN IF NOT EXISTS cclientfirstname varchar(4000), ADD COLUMN IF NOT EXISTS cclientmiddlename varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientlastname varchar(4000), ADD COLUMN IF NOT EXISTS naccounttype integer,
+    ADD COLUMN IF NOT EXISTS cmobilenumber varchar(4000), ADD COLUMN IF NOT EXISTS cclientstatus varchar(4000),
+    ADD COLUMN IF NOT EXISTS dentrydate date;
+ALTER TABLE ldbo.tblsetupparameters ADD COLUMN IF NOT EXISTS nsmsprovider numeric;
+UPDATE ldbo.tblsetupparameters SET nsmsprovider = 5 WHERE cfirmnumber = '1';
+CREATE TABLE zensatro.tblsmsdetails (
+    ncommonclientnumber numeric, cclientcode varchar(20), csmssendtonumber varchar(20), nsmsprovider numeric,
+    cclientstatus varchar(20), nreturnstatus numeric, cmessagedescription varchar(4000), nserialno varchar(20),
+    dsentdate date, csendbyuser varchar(50), creturnmessage varchar(4000), nsmsoutputtype numeric
+);
+CREATE PROCEDURE pk_smsdetail.sp_smslog(OUT oresult varchar, icuact varchar, incomclno numeric, icclientcode varchar,
+    icphoneno varchar, insmsprovider numeric, icclientstatus varchar, inreturnstatus numeric, icmsgdesc varchar,
+    inserialno varchar, idsenddate varchar, icsendbyuser varchar, icreturnmsg varchar, insmsoutputtype numeric)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+BEGIN
+  INSERT INTO zensatro.tblsmsdetails VALUES (incomclno, icclientcode, icphoneno, insmsprovider, icclientstatus,
+    inreturnstatus, icmsgdesc, inserialno, to_date(idsenddate, 'DD/Mon/YYYY'), icsendbyuser, icreturnmsg, insmsoutputtype);
+  oresult := '99SMS Log Saved Successfully';
+END $$;
+-- Oracle's DECODE with six search/result pairs (Send SMS's client status names), beyond db/120's four; as in Oracle,
+-- a NULL matches a NULL (or '') search.
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text,
+                                s4 anyelement, r4 text, s5 anyelement, r5 text, s6 anyelement, r6 text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
+              WHEN expr IS NOT DISTINCT FROM s2 OR (expr IS NULL AND s2::text = '') THEN r2
+              WHEN expr IS NOT DISTINCT FROM s3 OR (expr IS NULL AND s3::text = '') THEN r3
+              WHEN expr IS NOT DISTINCT FROM s4 OR (expr IS NULL AND s4::text = '') THEN r4
+              WHEN expr IS NOT DISTINCT FROM s5 OR (expr IS NULL AND s5::text = '') THEN r5
+              WHEN expr IS NOT DISTINCT FROM s6 OR (expr IS NULL AND s6::text = '') THEN r6 END
+$$;

@@ -92,7 +92,7 @@ Partial Public Class frmSendSMS
                                 ' that inwarded rows can take part in the join on that column at
                                 ' the outer level.
                                 sCol2 = sCol2 & "  SELECT 0 as SendSMS,Tblclientinward.cclientcode ,tblclientinward.nserialno as ncommonclientnumber,"
-                                sCol2 = sCol2 & "  trim(tblclientinward.cclientfirstname) or trim(tblclientinward.cclientmiddlename) or "
+                                sCol2 = sCol2 & "  trim(tblclientinward.cclientfirstname)||trim(tblclientinward.cclientmiddlename)||"
                                 sCol2 = sCol2 & "  trim(tblclientinward. Cclientlastname) as  CCLIENTNAME,"
                                 sCol2 = sCol2 & "  tblclientinward.naccounttype ,"
                                 sCol2 = sCol2 & "  TBLACCOUNTTYPE.CACCOUNTDESC ,"
@@ -147,8 +147,8 @@ Partial Public Class frmSendSMS
                                 ' The real address columns replace the blank placeholder only in
                                 ' this type's own derived table. The literal 'MA' in CSMSTYPE2
                                 ' tags the row with its notice type.
-                                sClientAddressCols = sClientAddressCols & " ,trim(tblcldetailsaudit.OLDCCLIENTADDRESS1)or','ortrim(tblcldetailsaudit.OLDCCLIENTADDRESS2)or','ortrim(tblcldetailsaudit.OLDCCLIENTADDRESS3)or','ortrim(tblcldetailsaudit.OLDCCLIENTCOUNTRY)or','ortrim(tblcldetailsaudit.OLDCCLIENTSTATE)or','ortrim(tblcldetailsaudit.OLDCCLIENTCITY) or ' - ' ortrim(tblcldetailsaudit.OLDCCLIENTPIN) as OLDCCLIENTADDRESS"
-                                sClientAddressCols = sClientAddressCols & " ,trim(tblcldetailsaudit.NEWCCLIENTADDRESS1)or','ortrim(tblcldetailsaudit.NEWCCLIENTADDRESS2)or','ortrim(tblcldetailsaudit.NEWCCLIENTADDRESS3)or','ortrim(tblcldetailsaudit.NEWCCLIENTCOUNTRY)or','ortrim(tblcldetailsaudit.NEWCCLIENTSTATE)or','ortrim(tblcldetailsaudit.NEWCCLIENTCITY) or ' - ' ortrim(tblcldetailsaudit.NEWCCLIENTPIN) as NEWCCLIENTADDRESS"
+                                sClientAddressCols = sClientAddressCols & " ,trim(tblcldetailsaudit.OLDCCLIENTADDRESS1)||','||trim(tblcldetailsaudit.OLDCCLIENTADDRESS2)||','||trim(tblcldetailsaudit.OLDCCLIENTADDRESS3)||','||trim(tblcldetailsaudit.OLDCCLIENTCOUNTRY)||','||trim(tblcldetailsaudit.OLDCCLIENTSTATE)||','||trim(tblcldetailsaudit.OLDCCLIENTCITY)||' - ' ortrim(tblcldetailsaudit.OLDCCLIENTPIN) as OLDCCLIENTADDRESS"
+                                sClientAddressCols = sClientAddressCols & " ,trim(tblcldetailsaudit.NEWCCLIENTADDRESS1)||','||trim(tblcldetailsaudit.NEWCCLIENTADDRESS2)||','||trim(tblcldetailsaudit.NEWCCLIENTADDRESS3)||','||trim(tblcldetailsaudit.NEWCCLIENTCOUNTRY)||','||trim(tblcldetailsaudit.NEWCCLIENTSTATE)||','||trim(tblcldetailsaudit.NEWCCLIENTCITY)||' - ' ortrim(tblcldetailsaudit.NEWCCLIENTPIN) as NEWCCLIENTADDRESS"
                                 sClientAddressCols = sClientAddressCols & " ,'MA' as CSMSTYPE2"
 
                                 sFrom2 = sFrom & " ,tblcldetailsaudit"
@@ -172,8 +172,8 @@ Partial Public Class frmSendSMS
                                 sTempSelectQry3 = sTempSelectQry3 & " ,' ' as NEWCCORROSADDRESS"
                                 sTempSelectQry3 = sTempSelectQry3 & " ,' ' as CSMSTYPE3"
                                 sCorrosAddressCols = ""
-                                sCorrosAddressCols = sCorrosAddressCols & " ,trim(tblcldetailsaudit.OLDCCORROSADDRESS1)or','ortrim(tblcldetailsaudit.OLDCCORROSADDRESS2)or','ortrim(tblcldetailsaudit.OLDCCORROSADDRESS3)or','ortrim(tblcldetailsaudit.OLDCCORROSCOUNTRY)or','ortrim(tblcldetailsaudit.OLDCCORROSSTATE)or','ortrim(tblcldetailsaudit.OLDCCORROSCITY) or ' - ' ortrim(tblcldetailsaudit.OLDCCORROSPIN) as OLDCCORROSADDRESS"
-                                sCorrosAddressCols = sCorrosAddressCols & " ,trim(tblcldetailsaudit.NEWCCORROSADDRESS1)or','ortrim(tblcldetailsaudit.NEWCCORROSADDRESS2)or','ortrim(tblcldetailsaudit.NEWCCORROSADDRESS3)or','ortrim(tblcldetailsaudit.NEWCCORROSCOUNTRY)or','ortrim(tblcldetailsaudit.NEWCCORROSSTATE)or','ortrim(tblcldetailsaudit.NEWCCORROSCITY) or ' - ' ortrim(tblcldetailsaudit.NEWCCORROSPIN) as NEWCCORROSADDRESS"
+                                sCorrosAddressCols = sCorrosAddressCols & " ,trim(tblcldetailsaudit.OLDCCORROSADDRESS1)||','||trim(tblcldetailsaudit.OLDCCORROSADDRESS2)||','||trim(tblcldetailsaudit.OLDCCORROSADDRESS3)||','||trim(tblcldetailsaudit.OLDCCORROSCOUNTRY)||','||trim(tblcldetailsaudit.OLDCCORROSSTATE)||','||trim(tblcldetailsaudit.OLDCCORROSCITY)||' - ' ortrim(tblcldetailsaudit.OLDCCORROSPIN) as OLDCCORROSADDRESS"
+                                sCorrosAddressCols = sCorrosAddressCols & " ,trim(tblcldetailsaudit.NEWCCORROSADDRESS1)||','||trim(tblcldetailsaudit.NEWCCORROSADDRESS2)||','||trim(tblcldetailsaudit.NEWCCORROSADDRESS3)||','||trim(tblcldetailsaudit.NEWCCORROSCOUNTRY)||','||trim(tblcldetailsaudit.NEWCCORROSSTATE)||','||trim(tblcldetailsaudit.NEWCCORROSCITY)||' - ' ortrim(tblcldetailsaudit.NEWCCORROSPIN) as NEWCCORROSADDRESS"
                                 sCorrosAddressCols = sCorrosAddressCols & " ,'MA' as CSMSTYPE3"
                                 sFrom3 = sFrom & " ,tblcldetailsaudit"
                                 sTempWhereCondition3 = ""
@@ -257,8 +257,8 @@ Partial Public Class frmSendSMS
                                 ' and 13 to Others. Any other code gives NULL.
                                 sCol6 = sCol6 & " tblldclbankdetailsaudit.oldcbankaccountnumber,tblldclbankdetailsaudit.newcbankaccountnumber,decode(tblldclbankdetailsaudit.oldnbankaccounttype,1,'Savings',11,'Savings',2 ,'Current',12,'Current',3,'Others',13,'Others') as oldnaccounttype,"
                                 sCol6 = sCol6 & " decode(tblldclbankdetailsaudit.newnbankaccounttype,1,'Savings',11,'Savings',2 ,'Current',12,'Current',3,'Others',13,'Others') as newnaccounttype,tblldclbankdetailsaudit.oldcbankmicrcode,tblldclbankdetailsaudit.newcbankmicrcode,tblldclbankdetailsaudit.oldcifsccode,"
-                                sCol6 = sCol6 & " tblldclbankdetailsaudit.newcifsccode,(trim(tblldclbankdetailsaudit.oldcbankname)ortrim(tblldclbankdetailsaudit.oldcbankaccountnumber)ortrim(oldnbankaccounttype)ortrim(oldcbankmicrcode)ortrim(oldcifsccode)) as oldcbankdetails,"
-                                sCol6 = sCol6 & " (trim(tblldclbankdetailsaudit.newcbankname)ortrim(tblldclbankdetailsaudit.newcbankaccountnumber)ortrim(newnbankaccounttype)ortrim(newcbankmicrcode)ortrim(newcifsccode)) as newcbankdetails"
+                                sCol6 = sCol6 & " tblldclbankdetailsaudit.newcifsccode,(trim(tblldclbankdetailsaudit.oldcbankname)||trim(tblldclbankdetailsaudit.oldcbankaccountnumber)||trim(oldnbankaccounttype)||trim(oldcbankmicrcode)||trim(oldcifsccode)) as oldcbankdetails,"
+                                sCol6 = sCol6 & " (trim(tblldclbankdetailsaudit.newcbankname)||trim(tblldclbankdetailsaudit.newcbankaccountnumber)||trim(newnbankaccounttype)||trim(newcbankmicrcode)||trim(newcifsccode)) as newcbankdetails"
                                 sCol6 = sCol6 & " from tblclmast,tblldclbankdetailsaudit"
                                 sCol6 = sCol6 & " where tblclmast.ncommonclientnumber =tblldclbankdetailsaudit.ncommonclientnumber"
                                 ' This branch takes account types 1, 3, 5 and 7.
@@ -278,8 +278,8 @@ Partial Public Class frmSendSMS
                                 ' two.
                                 sCol6 = sCol6 & " tblcdslclbkdetailsaudit.oldcdividendbankcode as oldcbankmicrcode,tblcdslclbkdetailsaudit.newcdividendbankcode as newcbankmicrcode,"
                                 sCol6 = sCol6 & " tblcdslclbkdetailsaudit.oldcdividendbankbranch as oldcifsccode,tblcdslclbkdetailsaudit.newcdividendbankbranch as newcifsccode,"
-                                sCol6 = sCol6 & " (trim(tblmastera.cdpbankname)ortrim(oldcdividendbankaccountnumber)ortrim(oldndividendbankaccounttype)ortrim(oldcbankmicrcode)ortrim(oldcdividendbankbranch)) as oldcbankdetails,"
-                                sCol6 = sCol6 & " (trim(tblmasterb.cdpbankname)ortrim(newcdividendbankaccountnumber)ortrim(newndividendbankaccounttype)ortrim(newcbankmicrcode)ortrim(newcdividendbankbranch)) as newcbankdetails"
+                                sCol6 = sCol6 & " (trim(tblmastera.cdpbankname)||trim(oldcdividendbankaccountnumber)||trim(oldndividendbankaccounttype)||trim(oldcbankmicrcode)||trim(oldcdividendbankbranch)) as oldcbankdetails,"
+                                sCol6 = sCol6 & " (trim(tblmasterb.cdpbankname)||trim(newcdividendbankaccountnumber)||trim(newndividendbankaccounttype)||trim(newcbankmicrcode)||trim(newcdividendbankbranch)) as newcbankdetails"
                                 sCol6 = sCol6 & " from tblclmast,tblcdslclbkdetailsaudit,dpcdsl.tblbankmaster@cmcdsllink tblmastera,dpcdsl.tblbankmaster@cmcdsllink tblmasterb"
                                 sCol6 = sCol6 & " where tblcdslclbkdetailsaudit.oldcdividendbankcode =tblmastera.cdpbankmicrcode"
                                 sCol6 = sCol6 & " and tblcdslclbkdetailsaudit.newcdividendbankcode =tblmasterb.cdpbankmicrcode"
@@ -295,8 +295,8 @@ Partial Public Class frmSendSMS
                                 sCol6 = sCol6 & " tblclmast.cclientcode,tblnsdlclbkdetailsaudit.oldcbankname,tblnsdlclbkdetailsaudit.newcbankname,"
                                 sCol6 = sCol6 & " tblnsdlclbkdetailsaudit.oldcaccountnumber,tblnsdlclbkdetailsaudit.newcaccountnumber,"
                                 sCol6 = sCol6 & " decode(tblnsdlclbkdetailsaudit.oldnaccounttype,1,'Savings',11,'Savings',2 ,'Current',12,'Current',3,'Others',13,'Others') as oldnaccounttype,decode(tblnsdlclbkdetailsaudit.newnaccounttype,1,'Savings',11,'Savings',2 ,'Current',12,'Current',3,'Others',13,'Others') as newnaccounttype,"
-                                sCol6 = sCol6 & " tblnsdlclbkdetailsaudit.oldcbankmicrcode,tblnsdlclbkdetailsaudit.newcbankmicrcode,tblnsdlclbkdetailsaudit.oldcifsccode,tblnsdlclbkdetailsaudit.newcifsccode,(trim(oldcbankname)ortrim(oldcaccountnumber)ortrim(oldnaccounttype)ortrim(oldcbankmicrcode)ortrim(oldcifsccode)) as oldcbankdetails,"
-                                sCol6 = sCol6 & " (trim(newcbankname)ortrim(newcaccountnumber)ortrim(newnaccounttype)ortrim(newcbankmicrcode)ortrim(newcifsccode)) as newcbankdetails"
+                                sCol6 = sCol6 & " tblnsdlclbkdetailsaudit.oldcbankmicrcode,tblnsdlclbkdetailsaudit.newcbankmicrcode,tblnsdlclbkdetailsaudit.oldcifsccode,tblnsdlclbkdetailsaudit.newcifsccode,(trim(oldcbankname)||trim(oldcaccountnumber)||trim(oldnaccounttype)||trim(oldcbankmicrcode)||trim(oldcifsccode)) as oldcbankdetails,"
+                                sCol6 = sCol6 & " (trim(newcbankname)||trim(newcaccountnumber)||trim(newnaccounttype)||trim(newcbankmicrcode)||trim(newcifsccode)) as newcbankdetails"
                                 sCol6 = sCol6 & " from tblclmast,tblnsdlclbkdetailsaudit"
                                 sCol6 = sCol6 & " where tblclmast.ncommonclientnumber =tblnsdlclbkdetailsaudit.ncommonclientnumber"
                                 ' This branch takes account types 4, 5, 6 and 7.

@@ -831,4 +831,56 @@ Public Class AdminUtilitiesTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>Send SMS sends the default message to a client it lists, through the gateway of provider 5 (here a
+    ''' small one on 127.0.0.1 that answers success), and logs the message with the gateway's answer.</summary>
+    <Fact>
+    Public Sub SendSmsSendsToATickedClientThroughTheGatewayAndLogsIt()
+        Dim execute = Sub(sql As String) GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {sql})
+        Dim sent As New List(Of String)
+        Using gateway As New HttpListener()
+            gateway.Prefixes.Add("http://127.0.0.1:8733/sms/")
+            gateway.Start()
+            Dim serve As New Threading.Thread(Sub()
+                                                  Try
+                                                      Do
+                                                          Dim c = gateway.GetContext()
+                                                          SyncLock sent
+                                                              sent.Add(c.Request.QueryString("mobile") & " " & c.Request.QueryString("text"))
+                                                          End SyncLock
+                                                          Dim reply = Text.Encoding.UTF8.GetBytes("{""status"":""success""}")
+                                                          c.Response.OutputStream.Write(reply, 0, reply.Length)
+                                                          c.Response.Close()
+                                                      Loop
+                                                  Catch ex As Exception When TypeOf ex Is HttpListenerException OrElse TypeOf ex Is ObjectDisposedException
+                                                  End Try
+                                              End Sub) With {.IsBackground = True}
+            serve.Start()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                execute("DELETE FROM tblsmsprovider WHERE nsmsprovider = 5")
+                execute("INSERT INTO tblsmsprovider (nsmsprovider, csmsproviderlink, csmsuseridcaption, csmsuserid, csmsuserpwdcaption, csmsuserpwd, cphonenocaption, ctextcaption, cmessagesender) VALUES (5, 'http://127.0.0.1:8733/sms/?', 'user', 'ccm', 'password', 'ccm', 'mobile', 'text', 'CCMSMS')")
+                Dim screen = Open(Of WindowsApplication1.frmSendSMS)(menu, "mnuSendSMS")
+                Dim table = Function(grid As String) CType(CType(Member(screen, grid), DevExpress.XtraGrid.GridControl).DataSource, DataView).Table
+                table("grConSMSType").Select("NSMSTYPE = 1").Single()("Select") = 1D
+                For Each message As DataRow In table("grConMessage").Rows
+                    message("Message") = "Your account is opened"
+                Next
+                CType(Member(screen, "chkDefaultMessage"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                Assert.Empty(AnsweringYes(Sub() Toolbar(screen, "Refresh")))
+                table("grconSMSDetail").Select("CCLIENTCODE = 'C0001'").Single()("SENDSMS") = 1D
+                Assert.Equal({"SMS Details updated successfully"}, AnsweringYes(Sub() Toolbar(screen, "Send SMS")))
+                Assert.Equal({"9800000001 Your account is opened"}, sent)
+                Dim logged = table("grconViewLog").Select("[Client Code] = 'C0001'").Last()
+                Assert.Equal({"9800000001", "Message Sent Successfully"}, {logged("Mobile No"), logged("Returned Message")})
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+                execute("DELETE FROM tblsmsprovider WHERE nsmsprovider = 5")
+                gateway.Stop()
+            End Try
+        End Using
+    End Sub
 End Class
