@@ -617,3 +617,21 @@ LANGUAGE sql IMMUTABLE AS $$
               WHEN expr IS NOT DISTINCT FROM s5 OR (expr IS NULL AND s5::text = '') THEN r5
               WHEN expr IS NOT DISTINCT FROM s6 OR (expr IS NULL AND s6::text = '') THEN r6 END
 $$;
+
+-- Dishonor Entry Export's uncleared cheques: the L&D cash book over @cmldlink (ldbo.cashmain: each receipt voucher,
+-- whether the bank reconciled it) and the trade date some trading days (Monday to Friday) after a date
+-- (ldbo.fn_nexttradedate); the days a cheque may stay uncleared (tblparameter.ndays). One uncleared cheque of client 2
+-- (db/129's C0002), received ten days ago in the financial year of the parameters (2026).
+UPDATE zensatro.tblparameter SET ndays = 2;
+CREATE TABLE ldbo.cashmain (cbnumber varchar(20), cbdate date, nfinancialyear numeric, bankreco numeric,
+    nautovouchernumber numeric);
+CREATE FUNCTION ldbo.fn_nexttradedate(pddate timestamp, pcdays varchar, pnflag numeric) RETURNS date
+LANGUAGE sql STABLE AS $$
+  SELECT coalesce((SELECT d::date FROM generate_series(pddate::date + 1, pddate::date + 2 * pcdays::int + 7, interval '1 day') AS d
+                   WHERE extract(isodow FROM d) < 6 ORDER BY d OFFSET pcdays::int - 1 LIMIT 1), pddate::date)
+$$;
+INSERT INTO zensatro.tblstockspecific (ncommonclientnumber, cschemecode) VALUES (2, 'SPC1');
+INSERT INTO zensatro.tblutispecificbank (ncommonclientnumber, cchequenumber, crecieptno, cdescription, cchequestatus, creversalbrokflag)
+VALUES (2, '654321', 'R0002', 'UNCLEARED', 'Cheque Uncleared', 'N');
+INSERT INTO ldbo.cashmain (cbnumber, cbdate, nfinancialyear, bankreco, nautovouchernumber)
+VALUES ('R0002', current_date - 10, 2026, 0, 0);

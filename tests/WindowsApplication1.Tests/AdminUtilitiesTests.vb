@@ -807,6 +807,40 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
+    ''' <summary>Dishonor Entry lists the uncleared cheques (the L&amp;D cash book's receipts the bank has not reconciled
+    ''' some trading days on), exports their return schemes' brokerage and marks them reversed.</summary>
+    <Fact>
+    Public Sub DishonorEntryListsTheUnclearedChequesOfTheCashBookAndExportsThem()
+        Dim folder = Path.Combine(Path.GetTempPath(), "dishonour-export")
+        Directory.CreateDirectory(folder)
+        For Each old In Directory.GetFiles(folder)
+            File.Delete(old)
+        Next
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmDishonorEntry)(menu, "mnuDishonorExport")
+            CType(Member(screen, "lefirm"), DevExpress.XtraEditors.LookUpEdit).EditValue = "1"
+            CType(Member(screen, "leOption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Cheque Uncleared"
+            Dim refresh = CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton)
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Dim rows = CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows
+            Assert.Equal({"C0002 654321"}, rows.Cast(Of DataRow).Select(Function(r) r("CLIENT_CODE") & " " & r("CCHEQUENUMBER")))
+            CType(Member(screen, "SaveFileDialog1"), SaveFileDialog).InitialDirectory = folder
+            Assert.Equal({"Do You Want To Generate the File", "Cheque Status Updated Successfully"}, AnsweringYes(Sub() CType(Member(screen, "cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick(), folder))
+            Assert.Contains("Y~654321", File.ReadAllText(Directory.GetFiles(folder, "ChequeUncleared_BrokReduDeli*.Csv").Single()))
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Assert.Empty(CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+            For Each written In Directory.GetFiles(folder)
+                File.Delete(written)
+            Next
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SendSmsSavesTheMessagesOfItsTypes()
         Using ftp As New FtpReceiver()
