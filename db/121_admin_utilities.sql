@@ -635,3 +635,17 @@ INSERT INTO zensatro.tblutispecificbank (ncommonclientnumber, cchequenumber, cre
 VALUES (2, '654321', 'R0002', 'UNCLEARED', 'Cheque Uncleared', 'N');
 INSERT INTO ldbo.cashmain (cbnumber, cbdate, nfinancialyear, bankreco, nautovouchernumber)
 VALUES ('R0002', current_date - 10, 2026, 0, 0);
+
+-- Its bounced cheques: the cash book's vouchers (ldbo.cashrpmain: a bounce reverses a receipt with the cheque
+-- 'R-' and its number) and their lines (ldbo.cashrepa: a receipt line names its client in its narration, "$:code]").
+-- One bounced cheque of client 1 in the clients' L&D firm (db/129's F01): its receipt voucher RV01 and reversal PV01.
+CREATE TABLE ldbo.cashrpmain (firmnumber varchar(10), nfinancialyear numeric, cbnumber varchar(20), cbdate date,
+    cboowncode varchar(20), cheque varchar(20), cbamount numeric, nchequebounce numeric, nautovouchernumber numeric);
+CREATE TABLE ldbo.cashrepa (firmnumber varchar(10), nfinancialyear numeric, cbnumber varchar(20), cbdate date,
+    cboowncode varchar(20), cheque varchar(20), recpay varchar(1), cbcredit numeric, cbdesc4 varchar(200));
+INSERT INTO zensatro.tblutispecificbank (ncommonclientnumber, cchequenumber, crecieptno, cdescription, cchequestatus, creversalbrokflag)
+VALUES (1, '345678', 'RV01', 'BOUNCED', 'Cheque Bounce', 'N');
+INSERT INTO ldbo.cashrpmain VALUES ('F01', 2026, 'RV01', current_date - 5, 'BANK1', '345678', 5000, 0, 1),
+    ('F01', 2026, 'PV01', current_date - 1, 'BANK1', 'R-345678', 5000, 1, 0);
+INSERT INTO ldbo.cashrepa VALUES ('F01', 2026, 'RV01', current_date - 5, 'C0001', '345678', 'R', 5000, 'RECEIPT [$:C0001]'),
+    ('F01', 2026, 'PV01', current_date - 1, 'C0001', 'R-345678', 'P', 0, 'CHEQUE BOUNCE');

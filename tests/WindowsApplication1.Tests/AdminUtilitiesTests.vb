@@ -841,6 +841,37 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
+    ''' <summary>Dishonor Entry lists the bounced cheques (a cash book reversal of a client's receipt cheque) of the firm
+    ''' asked for, and after the export they are marked reversed and listed no more.</summary>
+    <Fact>
+    Public Sub DishonorEntryListsTheBouncedChequesOfTheCashBookAndMarksThemReversed()
+        Dim folder = Path.Combine(Path.GetTempPath(), "dishonour-export")
+        Directory.CreateDirectory(folder)
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmDishonorEntry)(menu, "mnuDishonorExport")
+            ' The clients' L&D firm (db/129's F01).
+            CType(Member(screen, "lefirm"), DevExpress.XtraEditors.LookUpEdit).EditValue = "F01"
+            CType(Member(screen, "leOption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Cheque Bounce"
+            Dim refresh = CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton)
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Dim rows = CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows
+            Assert.Equal({"C0001 345678 R-345678"}, rows.Cast(Of DataRow).Select(Function(r) r("CLIENT_CODE") & " " & r("CCHEQUENUMBER") & " " & r("CREVERSALCHEQUENUMBER")))
+            CType(Member(screen, "SaveFileDialog1"), SaveFileDialog).InitialDirectory = folder
+            Assert.Contains("Cheque Status Updated Successfully", AnsweringYes(Sub() CType(Member(screen, "cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick(), folder))
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Assert.Empty(CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+            For Each written In Directory.GetFiles(folder)
+                File.Delete(written)
+            Next
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SendSmsSavesTheMessagesOfItsTypes()
         Using ftp As New FtpReceiver()
