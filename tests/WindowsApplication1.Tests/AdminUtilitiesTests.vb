@@ -283,10 +283,14 @@ Public Class AdminUtilitiesTests
 
     ''' <summary>Company Parameter's Edit, then Save: a feature switched on without its value is refused with the screen's
     ''' message; a changed parameter goes to the database (its files by FTP, its values by the server command) and
-    ''' shows again when the screen opens anew.</summary>
-    <Fact>
-    Public Sub CompanyParameterIsEditedSavedAndShownAgain()
-        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+    ''' shows again when the screen opens anew; after an HO login and after a Branch login, whose calls go through the
+    ''' service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub CompanyParameterIsEditedSavedAndShownAgain(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345", branch)
         Try
             Using New FtpReceiver()
                 Dim screen = Open(Of WindowsApplication1.frmParameter)(menu, "mnucompparameter")
@@ -310,10 +314,12 @@ Public Class AdminUtilitiesTests
                 Assert.Equal("2121", screen.Controls.Find("ntxtportnumber", True)(0).Text)
             End Using
         Finally
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
             For Each f In menu.MdiChildren
                 f.Dispose()
             Next
             menu.Dispose()
+            If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
         End Try
     End Sub
 
