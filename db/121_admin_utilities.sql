@@ -578,3 +578,74 @@ BEGIN
   EXECUTE 'UPDATE zensatro.tblparameter SET ' || substr(lcset, 3);
   oresult := '2BParameter details saved successfully';
 END $$;
+
+-- Send SMS's sending: the default firm's SMS provider (tblsetupparameters@cmldlink, which db/116 makes without it);
+-- the screen sends through provider 5 (SMS Setting adds it; its link names the gateway); the inwarded clients that
+-- it lists with the opened ones (tblclientinward, as db/129 makes it, with the columns it reads); each sent message's
+-- log (tblsmsdetails), which PK_SMSDETAIL.SP_SMSLOG writes (dd/Mon/yyyy dates).
+CREATE TABLE IF NOT EXISTS zensatro.tblclientinward (cclientcode varchar(4000));
+ALTER TABLE zensatro.tblclientinward ADD COLUMN IF NOT EXISTS nserialno numeric,
+    ADD COLUMN IF NOT EXISTS cclientfirstname varchar(4000), ADD COLUMN IF NOT EXISTS cclientmiddlename varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientlastname varchar(4000), ADD COLUMN IF NOT EXISTS naccounttype integer,
+    ADD COLUMN IF NOT EXISTS cmobilenumber varchar(4000), ADD COLUMN IF NOT EXISTS cclientstatus varchar(4000),
+    ADD COLUMN IF NOT EXISTS dentrydate date;
+ALTER TABLE ldbo.tblsetupparameters ADD COLUMN IF NOT EXISTS nsmsprovider numeric;
+UPDATE ldbo.tblsetupparameters SET nsmsprovider = 5 WHERE cfirmnumber = '1';
+CREATE TABLE zensatro.tblsmsdetails (
+    ncommonclientnumber numeric, cclientcode varchar(20), csmssendtonumber varchar(20), nsmsprovider numeric,
+    cclientstatus varchar(20), nreturnstatus numeric, cmessagedescription varchar(4000), nserialno varchar(20),
+    dsentdate date, csendbyuser varchar(50), creturnmessage varchar(4000), nsmsoutputtype numeric
+);
+CREATE PROCEDURE pk_smsdetail.sp_smslog(OUT oresult varchar, icuact varchar, incomclno numeric, icclientcode varchar,
+    icphoneno varchar, insmsprovider numeric, icclientstatus varchar, inreturnstatus numeric, icmsgdesc varchar,
+    inserialno varchar, idsenddate varchar, icsendbyuser varchar, icreturnmsg varchar, insmsoutputtype numeric)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+BEGIN
+  INSERT INTO zensatro.tblsmsdetails VALUES (incomclno, icclientcode, icphoneno, insmsprovider, icclientstatus,
+    inreturnstatus, icmsgdesc, inserialno, to_date(idsenddate, 'DD/Mon/YYYY'), icsendbyuser, icreturnmsg, insmsoutputtype);
+  oresult := '99SMS Log Saved Successfully';
+END $$;
+-- Oracle's DECODE with six search/result pairs (Send SMS's client status names), beyond db/120's four; as in Oracle,
+-- a NULL matches a NULL (or '') search.
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text,
+                                s4 anyelement, r4 text, s5 anyelement, r5 text, s6 anyelement, r6 text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
+              WHEN expr IS NOT DISTINCT FROM s2 OR (expr IS NULL AND s2::text = '') THEN r2
+              WHEN expr IS NOT DISTINCT FROM s3 OR (expr IS NULL AND s3::text = '') THEN r3
+              WHEN expr IS NOT DISTINCT FROM s4 OR (expr IS NULL AND s4::text = '') THEN r4
+              WHEN expr IS NOT DISTINCT FROM s5 OR (expr IS NULL AND s5::text = '') THEN r5
+              WHEN expr IS NOT DISTINCT FROM s6 OR (expr IS NULL AND s6::text = '') THEN r6 END
+$$;
+
+-- Dishonor Entry Export's uncleared cheques: the L&D cash book over @cmldlink (ldbo.cashmain: each receipt voucher,
+-- whether the bank reconciled it) and the trade date some trading days (Monday to Friday) after a date
+-- (ldbo.fn_nexttradedate); the days a cheque may stay uncleared (tblparameter.ndays). One uncleared cheque of client 2
+-- (db/129's C0002), received ten days ago in the financial year of the parameters (2026).
+UPDATE zensatro.tblparameter SET ndays = 2;
+CREATE TABLE ldbo.cashmain (cbnumber varchar(20), cbdate date, nfinancialyear numeric, bankreco numeric,
+    nautovouchernumber numeric);
+CREATE FUNCTION ldbo.fn_nexttradedate(pddate timestamp, pcdays varchar, pnflag numeric) RETURNS date
+LANGUAGE sql STABLE AS $$
+  SELECT coalesce((SELECT d::date FROM generate_series(pddate::date + 1, pddate::date + 2 * pcdays::int + 7, interval '1 day') AS d
+                   WHERE extract(isodow FROM d) < 6 ORDER BY d OFFSET pcdays::int - 1 LIMIT 1), pddate::date)
+$$;
+INSERT INTO zensatro.tblstockspecific (ncommonclientnumber, cschemecode) VALUES (2, 'SPC1');
+INSERT INTO zensatro.tblutispecificbank (ncommonclientnumber, cchequenumber, crecieptno, cdescription, cchequestatus, creversalbrokflag)
+VALUES (2, '654321', 'R0002', 'UNCLEARED', 'Cheque Uncleared', 'N');
+INSERT INTO ldbo.cashmain (cbnumber, cbdate, nfinancialyear, bankreco, nautovouchernumber)
+VALUES ('R0002', current_date - 10, 2026, 0, 0);
+
+-- Its bounced cheques: the cash book's vouchers (ldbo.cashrpmain: a bounce reverses a receipt with the cheque
+-- 'R-' and its number) and their lines (ldbo.cashrepa: a receipt line names its client in its narration, "$:code]").
+-- One bounced cheque of client 1 in the clients' L&D firm (db/129's F01): its receipt voucher RV01 and reversal PV01.
+CREATE TABLE ldbo.cashrpmain (firmnumber varchar(10), nfinancialyear numeric, cbnumber varchar(20), cbdate date,
+    cboowncode varchar(20), cheque varchar(20), cbamount numeric, nchequebounce numeric, nautovouchernumber numeric);
+CREATE TABLE ldbo.cashrepa (firmnumber varchar(10), nfinancialyear numeric, cbnumber varchar(20), cbdate date,
+    cboowncode varchar(20), cheque varchar(20), recpay varchar(1), cbcredit numeric, cbdesc4 varchar(200));
+INSERT INTO zensatro.tblutispecificbank (ncommonclientnumber, cchequenumber, crecieptno, cdescription, cchequestatus, creversalbrokflag)
+VALUES (1, '345678', 'RV01', 'BOUNCED', 'Cheque Bounce', 'N');
+INSERT INTO ldbo.cashrpmain VALUES ('F01', 2026, 'RV01', current_date - 5, 'BANK1', '345678', 5000, 0, 1),
+    ('F01', 2026, 'PV01', current_date - 1, 'BANK1', 'R-345678', 5000, 1, 0);
+INSERT INTO ldbo.cashrepa VALUES ('F01', 2026, 'RV01', current_date - 5, 'C0001', '345678', 'R', 5000, 'RECEIPT [$:C0001]'),
+    ('F01', 2026, 'PV01', current_date - 1, 'C0001', 'R-345678', 'P', 0, 'CHEQUE BOUNCE');
