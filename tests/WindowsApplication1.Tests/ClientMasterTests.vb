@@ -320,7 +320,8 @@ Public Class ClientMasterTests
 
     ''' <summary>A Branch login (through the service's host, started as BranchLoginTests starts it) opens the client
     ''' master from its menu item, and its PAN check goes to the service's pancheckwithAPI, which answers what it
-    ''' reaches: with no PAN-service certificate or URL set, the client shows the check's failure.</summary>
+    ''' reaches: with no PAN-service certificate or URL set, the client shows the check's failure. A new client is saved
+    ''' through the service too.</summary>
     <Fact>
     Public Sub BranchLoginOpensTheClientMasterAndItsPanCheckAsksTheService()
         Dim lcExe As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
@@ -365,6 +366,8 @@ Public Class ClientMasterTests
                     Assert.StartsWith("Err", reply)
                     Assert.Equal("ZENSATRO - PAN Verify", shown.Last())
                     Assert.Equal("", answer)
+                    ' The client's save goes through the service's procedure call.
+                    Assert.Equal({"Client T22BR Saved Successfully"}, EnterNewClient(screen, "T22BR"))
                 Finally
                     Close(screen, menu)
                 End Try
