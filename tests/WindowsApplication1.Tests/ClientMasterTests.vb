@@ -155,6 +155,14 @@ Public Class ClientMasterTests
         Return Press(screen, Keys.Control Or Keys.S)
     End Function
 
+    ''' <summary>Deletes this class's clients (codes T22...) from the client tables, which other classes' reports read.</summary>
+    Private Shared Sub DeleteTestClients()
+        Dim execute = Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        For Each table In {"tblcldetails", "tblldcldetails", "tblcdslcldetails", "tblnsdlcldetails", "tblclmast"}
+            execute.Invoke(Nothing, {"delete from " & table & " where ncommonclientnumber in (select ncommonclientnumber from tblclmast where cclientcode like 'T22%')"})
+        Next
+    End Sub
+
     ''' <summary>A new client entered on every tab is saved (Ctrl+N, Ctrl+S), and found again through the client
     ''' browse list (Ctrl+E), which shows it on every tab.</summary>
     <Fact>
@@ -179,6 +187,7 @@ Public Class ClientMasterTests
             Assert.Equal("NB22", Field(screen, "loUsrNSDLDetails", "ctxtnsdlbranch").Text)
         Finally
             Close(screen, menu)
+            DeleteTestClients()
         End Try
     End Sub
 
@@ -209,6 +218,7 @@ Public Class ClientMasterTests
             Assert.Equal("", Member(Of Control)(screen, "ctxtClientCode").Text)
         Finally
             Close(screen, menu)
+            DeleteTestClients()
         End Try
     End Sub
 
@@ -227,6 +237,7 @@ Public Class ClientMasterTests
             Assert.True(Member(Of Control)(screen, "ctxtClientCode").Enabled)
         Finally
             Close(screen, menu)
+            DeleteTestClients()
         End Try
     End Sub
 
@@ -373,6 +384,7 @@ Public Class ClientMasterTests
                 End Try
             Finally
                 loginType.SetValue(Nothing, 0)
+                DeleteTestClients()
                 If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
             End Try
         End Using
