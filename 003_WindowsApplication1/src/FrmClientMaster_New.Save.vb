@@ -1,12 +1,12 @@
 ' The client master's New, Edit, Save and Delete. The toolbar raises them as events (FrmClientMaster_New.8: btnNew,
 ' btnSave, btnEdit, btnDelete) and the keyboard calls them by name (.89: Ctrl+N, Ctrl+S, Ctrl+E, Ctrl+D), but no file
 ' held them, nor the Escape reset (ESCfee) and the Ctrl+F and Ctrl+B jumps: written from those callers. A client is
-' kept in this program's client tables (tblclmast with its general, KRA, FATCA, L&D, CDSL and NSDL details, as the client reports
-' read them) through sp_saveclientmaster and sp_deleteclientmaster (db/122_client_master.sql).
+' kept in this program's client tables (tblclmast with its general, KRA, FATCA, L&D, CDSL and NSDL details, as the
+' client reports read them) through sp_saveclientmaster and sp_deleteclientmaster (db/122_client_master.sql). The open
+' mode that .89's keys follow (mstrOpenMode) is empty while no client is entered or changed, else New or Mod.
 Imports DevExpress.XtraEditors
 
 Partial Public Class FrmClientMaster_New
-    ' mstrOpenMode (.89), which .89's keys follow: empty while no client is entered or edited, else New or Mod.
     ''' <summary>Clears the tabs and frees the client code for a new client.</summary>
     Friend Sub NewClient() Handles Me.btnNew
         ESCfee()
