@@ -155,6 +155,14 @@ Public Class ClientMasterTests
         Return Press(screen, Keys.Control Or Keys.S)
     End Function
 
+    ''' <summary>Deletes this class's clients (codes T22...) from the client tables, which other classes' reports read.</summary>
+    Private Shared Sub DeleteTestClients()
+        Dim execute = Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        For Each table In {"tblcldetails", "tblldcldetails", "tblcdslcldetails", "tblnsdlcldetails", "tblclmast"}
+            execute.Invoke(Nothing, {"delete from " & table & " where ncommonclientnumber in (select ncommonclientnumber from tblclmast where cclientcode like 'T22%')"})
+        Next
+    End Sub
+
     ''' <summary>A new client entered on every tab is saved (Ctrl+N, Ctrl+S), and found again through the client
     ''' browse list (Ctrl+E), which shows it on every tab.</summary>
     <Fact>
@@ -179,6 +187,7 @@ Public Class ClientMasterTests
             Assert.Equal("NB22", Field(screen, "loUsrNSDLDetails", "ctxtnsdlbranch").Text)
         Finally
             Close(screen, menu)
+            DeleteTestClients()
         End Try
     End Sub
 
@@ -209,6 +218,7 @@ Public Class ClientMasterTests
             Assert.Equal("", Member(Of Control)(screen, "ctxtClientCode").Text)
         Finally
             Close(screen, menu)
+            DeleteTestClients()
         End Try
     End Sub
 
@@ -227,6 +237,7 @@ Public Class ClientMasterTests
             Assert.True(Member(Of Control)(screen, "ctxtClientCode").Enabled)
         Finally
             Close(screen, menu)
+            DeleteTestClients()
         End Try
     End Sub
 
@@ -320,7 +331,8 @@ Public Class ClientMasterTests
 
     ''' <summary>A Branch login (through the service's host, started as BranchLoginTests starts it) opens the client
     ''' master from its menu item, and its PAN check goes to the service's pancheckwithAPI, which answers what it
-    ''' reaches: with no PAN-service certificate or URL set, the client shows the check's failure.</summary>
+    ''' reaches: with no PAN-service certificate or URL set, the client shows the check's failure. A new client is saved
+    ''' through the service too.</summary>
     <Fact>
     Public Sub BranchLoginOpensTheClientMasterAndItsPanCheckAsksTheService()
         Dim lcExe As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
@@ -365,11 +377,14 @@ Public Class ClientMasterTests
                     Assert.StartsWith("Err", reply)
                     Assert.Equal("ZENSATRO - PAN Verify", shown.Last())
                     Assert.Equal("", answer)
+                    ' The client's save goes through the service's procedure call.
+                    Assert.Equal({"Client T22BR Saved Successfully"}, EnterNewClient(screen, "T22BR"))
                 Finally
                     Close(screen, menu)
                 End Try
             Finally
                 loginType.SetValue(Nothing, 0)
+                DeleteTestClients()
                 If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
             End Try
         End Using
