@@ -1,0 +1,78 @@
+-- Data of the client brokerage screens (group A2-brokerage-company, its brokerage half).
+
+-- Brokerage reduction (FrmBrokerageRedem), its confirmation (FrmBrokRedemConf) and file generation (FrmBrokFileGen):
+-- the slabs a reduction may propose, the clients' requests, and the days after which a request lapses.
+-- The slab type is blank-padded (the reduction compares it with 'DELIVERY  ').
+CREATE TABLE zensatro.tblstockbrokeragedetails (cbrokcode varchar(4000), nbrokpercentge numeric,
+    cbrokeragetype char(10));
+INSERT INTO zensatro.tblstockbrokeragedetails (cbrokcode, nbrokpercentge, cbrokeragetype) VALUES
+('DEL025', 0.25, 'DELIVERY'), ('DEL015', 0.15, 'DELIVERY'), ('JOB005', 0.05, 'JOBBING'), ('JOB002', 0.02, 'JOBBING');
+CREATE TABLE zensatro.tblstockbrokcldetails (drequestdate timestamp, nbrokrequestnumber numeric,
+    cfirmnumber varchar(4000), ncommonclientnumber numeric, cusername varchar(4000), ndpholdingvalue numeric,
+    nfinalclialbalance numeric, nledgerbalance numeric, nlastfyturnover numeric, nlastfybrokerage numeric,
+    ncurrentfyturnover numeric, ncurrentfybrokerage numeric, nchequsubmit numeric, nvaluechequsubmit numeric,
+    nchequbounce numeric, dlastchequbounce date, ndeliverycurrentbrok numeric, njobbingcurrentbrok numeric,
+    ndeliveryproposedbrok numeric, njobbingproposedbrok numeric, cremark varchar(4000), cbranchcode varchar(4000),
+    cbruser varchar(4000), cbrremark varchar(4000), camuser varchar(4000), camremark varchar(4000),
+    crmuser varchar(4000), crmremark varchar(4000), cchuser varchar(4000), cchremark varchar(4000),
+    cstatusflag varchar(1), cdeliveryproposedbrokcode varchar(4000), cjobbingproposedbrokcode varchar(4000),
+    creject varchar(1), cdeliverycurrbrokcode varchar(4000), cjobbingcurrbrokcode varchar(4000),
+    cautoreject varchar(1), crejectby varchar(4000), drejectdate date, cfilegenerated varchar(1));
+ALTER TABLE zensatro.tblparameter ADD COLUMN IF NOT EXISTS nbrokcancelldays numeric;
+UPDATE zensatro.tblparameter SET nbrokcancelldays = 3;
+-- The back office's trading calendar (over @cmldlink): the day pnDays trading days (Monday to Friday) after pdDate.
+CREATE OR REPLACE FUNCTION ldbo.fn_nexttradedate(pdDate date, pnDays integer, pnFrom integer) RETURNS date
+LANGUAGE plpgsql AS $$
+DECLARE ldDate date := pdDate; lnLeft integer := pnDays;
+BEGIN
+    WHILE lnLeft > 0 LOOP
+        ldDate := ldDate + 1;
+        IF extract(isodow FROM ldDate) < 6 THEN lnLeft := lnLeft - 1; END IF;
+    END LOOP;
+    RETURN ldDate;
+END $$;
+
+-- The clients' current L&D delivery and jobbing brokerage codes.
+CREATE TABLE zensatro.tblldcljobbingbrok (ncommonclientnumber numeric, cjobbingbrokcode varchar(4000));
+CREATE TABLE zensatro.tblldcldeliverybrok (ncommonclientnumber numeric, cdeliverybrokcode varchar(4000));
+
+-- The client tables as db/129_reports.sql defines them (it runs after this file).
+CREATE TABLE IF NOT EXISTS zensatro.tblclmast (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS cclientcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientname varchar(4000), ADD COLUMN IF NOT EXISTS daccountopendon date,
+    ADD COLUMN IF NOT EXISTS naccounttype integer, ADD COLUMN IF NOT EXISTS cclientstatus varchar(1);
+CREATE TABLE IF NOT EXISTS zensatro.tblldcldetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000), ADD COLUMN IF NOT EXISTS cowncode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cterminalid varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblldcldpbank (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldcldpbank ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000);
+
+-- Clients of these screens (common client numbers 2401-2403, terminal ids UCC2401-UCC2403). Their L&D firm is the
+-- program's default firm (gcdefaultfirm), which no login sets: ''.
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype,
+    cclientstatus) VALUES
+(2401, 'CB2401', 'MEERA KULKARNI', current_date, 1, 'T'),
+(2402, 'CB2402', 'ROHAN MEHTA', current_date, 1, 'T'),
+(2403, 'CB2403', 'SUNIL PATIL', current_date, 1, 'T');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cterminalid, cowncode) VALUES
+(2401, 'HO', '', 'UCC2401', 'OWN2401'), (2402, 'HO', '', 'UCC2402', 'OWN2402'), (2403, 'HO', '', 'UCC2403', 'OWN2403');
+INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES
+(2401, '', 'HO'), (2402, '', 'HO'), (2403, '', 'HO');
+INSERT INTO zensatro.tblldcldeliverybrok (ncommonclientnumber, cdeliverybrokcode) VALUES (2401, 'DEL025'), (2402, 'DEL025');
+INSERT INTO zensatro.tblldcljobbingbrok (ncommonclientnumber, cjobbingbrokcode) VALUES (2401, 'JOB005'), (2402, 'JOB005');
+-- The area manager of branch HO, whom a reduction request is mailed to.
+INSERT INTO zensatro.tbluserlevel (coperator, cuserlevel, cdesignation, cuseremail) VALUES
+('CBAREAMGR', 'U', 'AM', 'areamanager@localhost');
+INSERT INTO zensatro.tblccmiesubbranch (coperator, cbranchcode, callowdplogin) VALUES ('CBAREAMGR', 'HO', 'Y');
+-- A request of client 2402 that every level has passed (yesterday), waiting for its brokerage file; one of 2403
+-- waiting for its branch head.
+INSERT INTO zensatro.tblstockbrokcldetails (drequestdate, nbrokrequestnumber, cfirmnumber, ncommonclientnumber,
+    cusername, ndeliverycurrentbrok, njobbingcurrentbrok, ndeliveryproposedbrok, njobbingproposedbrok, cremark,
+    cbranchcode, cbruser, camuser, crmuser, cchuser, cstatusflag, cdeliveryproposedbrokcode, cjobbingproposedbrokcode,
+    cdeliverycurrbrokcode, cjobbingcurrbrokcode) VALUES
+(current_date - 1, 0, '', 2402, 'CCMADMIN', 0.25, 0.05, 0.15, 0.02, 'LOYAL CLIENT', 'HO', 'BRHEAD', 'CBAREAMGR',
+    'RMGR', 'CHEAD', 'Y', 'DEL015', 'JOB002', 'DEL025', 'JOB005'),
+(current_date - 1, 0, '', 2403, 'CCMADMIN', 0.25, 0.05, 0.15, 0, 'HIGH VOLUME', 'HO', ' ', ' ', ' ', ' ', ' ',
+    'DEL015', ' ', 'DEL025', 'JOB005');

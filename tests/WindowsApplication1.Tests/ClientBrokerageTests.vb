@@ -1,0 +1,150 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The client brokerage screens (group A2-brokerage-company, its brokerage half) as frmMenu opens them for the seeded
+' user after the HO login, against the local database (db/start.sh, db/124_client_brokerage.sql). Needs an X display.
+Public Class ClientBrokerageTests
+    Private Shared Sub LogIn()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+    End Sub
+
+    ''' <summary>Logs in, clicks the menu item as the user does (frmMenu's own handler opens the screen) and gives the screen and the messages it showed.</summary>
+    Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String)) As Form
+        LogIn()
+        ClientsInDefaultFirm()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        shown = LoginTests.Answering(Sub()
+                                         menu.Show()
+                                         Dim barItem = CType(menu.GetType().GetField("_" & item, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(menu), DevExpress.XtraBars.BarItem)
+                                         barItem.PerformClick()
+                                         Application.DoEvents()
+                                         screen = menu.MdiChildren.Single()
+                                     End Sub)
+        Return screen
+    End Function
+
+    ''' <summary>
+    ''' The seeded clients' L&D firm is the program's default firm (gcdefaultfirm), which no login sets (''); db/129
+    ''' sets every seeded client's firm to F01 after db/124 seeds them, so the tests give theirs back.
+    ''' </summary>
+    Private Shared Sub ClientsInDefaultFirm()
+        Dim execute = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        execute.Invoke(Nothing, {"update tblldcldetails set cfirmnumber = '' where ncommonclientnumber between 2401 and 2403"})
+    End Sub
+
+    Private Shared Sub Close(screen As Form)
+        Dim menu = screen.MdiParent
+        LoginTests.Answering(Sub()
+                                 screen.Dispose()
+                                 menu.Dispose()
+                             End Sub)
+    End Sub
+
+    Private Shared Function Field(Of T)(screen As Form, name As String) As T
+        Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
+    End Function
+
+    <Theory>
+    <InlineData("mnuBrokerageRedem", "FrmBrokerageRedem")>
+    <InlineData("mnuBrokerageRedemconf", "FrmBrokRedemConf")>
+    <InlineData("mnuBrokFileGen", "FrmBrokFileGen")>
+    <InlineData("mnuBrokslabverify", "FrmBrokerageSlabverify")>
+    <InlineData("mnuclverifyforbrokmodification", "frmLDBrokSlabClientverify")>
+    <InlineData("mnucltransmitbrokmodification", "frmLDBrokSlabClientverify")>
+    <InlineData("mnuClientBrokUpdation", "frmClientBrokUpdation")>
+    Public Sub MenuItemOpensItsScreen(item As String, screen As String)
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu(item, shown)
+        Try
+            Assert.Equal(screen, opened.GetType().Name)
+            Assert.True(opened.Visible)
+            Assert.DoesNotContain(shown, Function(caption) caption.Contains("Application Error"))
+        Finally
+            Close(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Runs the control's own handler of that event (OnValidated, OnValidating, ...) as leaving the box does.</summary>
+    Private Shared Sub Raise(box As Control, handler As String, e As EventArgs)
+        GetType(Control).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Brokerage reduction: a client's terminal id brings its current slabs; a proposed delivery slab with a remark is saved as
+    ''' the client's request (and mailed to its branch's area manager); without a remark the screen refuses the save.
+    ''' </summary>
+    <Fact>
+    Public Sub BrokerageReductionSavesAClientsRequest()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokerageRedem", shown)
+        Try
+            Dim ucc = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtUccCode")
+            Dim deliveryPer = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lePropDelPer")
+            Dim remark = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtRemark")
+            Dim save = Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "CmdSave")
+            LoginTests.Answering(Sub()
+                                     ucc.Text = "UCC2401"
+                                     Raise(ucc, "OnValidated", EventArgs.Empty)
+                                 End Sub)
+            Assert.Equal("MEERA KULKARNI", Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtClientName").Text)
+            Assert.Equal("DEL025", Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtCurDelCode").Text)
+            LoginTests.Answering(Sub()
+                                     deliveryPer.EditValue = 0.15D
+                                     Raise(deliveryPer, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                                 End Sub)
+            Assert.Equal("DEL015", Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtPropDelCode").Text)
+            Const requests = "select cdeliveryproposedbrokcode, ndeliveryproposedbrok, cremark from tblstockbrokcldetails where ncommonclientnumber = 2401"
+            Assert.Equal({screen.Text}, LoginTests.Answering(Sub() save.PerformClick()).Select(Function(caption) caption.Split(":"c)(0)))
+            Assert.Equal(0, OtherMastersTests.Rows(requests).Rows.Count)
+            remark.Text = "LOYAL CLIENT"
+            LoginTests.Answering(Sub() save.PerformClick())
+            Dim saved = OtherMastersTests.Rows(requests)
+            Assert.Equal("DEL015", saved.Rows.Cast(Of DataRow)().Single()("cdeliveryproposedbrokcode"))
+            Assert.Equal(0.15D, CDec(saved.Rows(0)("ndeliveryproposedbrok")))
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>Brokerage reduction passing lists the requests waiting to be passed; one selected and rejected leaves the list, marked rejected.</summary>
+    <Fact>
+    Public Sub BrokerageReductionPassingRejectsARequest()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokerageRedemconf", shown)
+        Try
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwMain")
+            Dim row = grid.LocateByValue("CTERMINALID", "UCC2403")
+            Assert.True(row >= 0)
+            LoginTests.Answering(Sub()
+                                     grid.FocusedRowHandle = row
+                                     grid.SelectRow(row)
+                                     Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdReject").PerformClick()
+                                 End Sub)
+            Assert.Equal("Y", OtherMastersTests.Rows("select creject from tblstockbrokcldetails where ncommonclientnumber = 2403").Rows(0)(0))
+            Assert.True(grid.LocateByValue("CTERMINALID", "UCC2403") < 0)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>Brokerage file generation lists the requests not yet in a file: the passed one as Passed.</summary>
+    <Fact>
+    Public Sub BrokerageFileGenerationListsPassedRequests()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokFileGen", shown)
+        Try
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwMain")
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "CmdGetData").PerformClick())
+            Dim row = grid.LocateByValue("CTERMINALID", "UCC2402")
+            Assert.True(row >= 0)
+            Assert.Equal("Passed", grid.GetRowCellValue(row, "STATUS"))
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+End Class
