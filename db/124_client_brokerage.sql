@@ -76,3 +76,17 @@ INSERT INTO zensatro.tblstockbrokcldetails (drequestdate, nbrokrequestnumber, cf
     'RMGR', 'CHEAD', 'Y', 'DEL015', 'JOB002', 'DEL025', 'JOB005'),
 (current_date - 1, 0, '', 2403, 'CCMADMIN', 0.25, 0.05, 0.15, 0, 'HIGH VOLUME', 'HO', ' ', ' ', ' ', ' ', ' ',
     'DEL015', ' ', 'DEL025', 'JOB005');
+
+-- Client fees modification (FrmClientFeesModification): the clients' NSDL and CDSL fee codes with their periods, and
+-- the CDSL back office's fee codes (dpcdsl.tblclientfee over @cmcdsllink) its look-up offers.
+CREATE TABLE zensatro.tblnsdlclfess (ncommonclientnumber numeric, cfeesmaincode varchar(4000), dfromdate date,
+    dtodate date);
+CREATE TABLE zensatro.tblcdslclfess (ncommonclientnumber numeric, cfeesmaincode varchar(4000), dfromdate date,
+    dtodate date);
+CREATE TABLE dpcdsl.tblclientfee (cfeesmaincode varchar(4000));
+INSERT INTO dpcdsl.tblclientfee (cfeesmaincode) VALUES ('CDSLGEN'), ('CDSLSTAFF');
+-- The first seeded clients' fees (the screen opens on the first client of its navigator).
+INSERT INTO zensatro.tblnsdlclfess (ncommonclientnumber, cfeesmaincode, dfromdate, dtodate) VALUES
+(1, 'NSDLGEN', DATE '2026-04-01', DATE '2027-03-31'), (2401, 'NSDLGEN', DATE '2026-04-01', DATE '2027-03-31');
+INSERT INTO zensatro.tblcdslclfess (ncommonclientnumber, cfeesmaincode, dfromdate, dtodate) VALUES
+(1, 'CDSLGEN', DATE '2026-04-01', DATE '2027-03-31'), (2401, 'CDSLGEN', DATE '2026-04-01', DATE '2027-03-31');

@@ -57,6 +57,7 @@ Public Class ClientBrokerageTests
     <InlineData("mnuclverifyforbrokmodification", "frmLDBrokSlabClientverify")>
     <InlineData("mnucltransmitbrokmodification", "frmLDBrokSlabClientverify")>
     <InlineData("mnuClientBrokUpdation", "frmClientBrokUpdation")>
+    <InlineData("mnuClientFeesMidification", "FrmClientFeesModification")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim shown As List(Of String) = Nothing
         Dim opened = OpenFromMenu(item, shown)
@@ -143,6 +144,24 @@ Public Class ClientBrokerageTests
             Dim row = grid.LocateByValue("CTERMINALID", "UCC2402")
             Assert.True(row >= 0)
             Assert.Equal("Passed", grid.GetRowCellValue(row, "STATUS"))
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>Client fees modification opens on its navigator's first client and shows that client's NSDL and CDSL fee codes.</summary>
+    <Fact>
+    Public Sub ClientFeesModificationShowsAClientsFees()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuClientFeesMidification", shown)
+        Try
+            Dim client = screen.GetType().GetField("mcCommonClient", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen).ToString()
+            Dim nsdl = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwNSDLFeesDetails")
+            Dim expected = OtherMastersTests.Rows("select cfeesmaincode from tblnsdlclfess where ncommonclientnumber = " & client & " order by dtodate").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToList()
+            Assert.NotEmpty(expected)
+            Assert.Equal(expected, Enumerable.Range(0, nsdl.RowCount).Select(Function(i) CStr(nsdl.GetRowCellValue(i, "CFEESMAINCODE"))).ToList())
+            Dim cdsl = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCDSLFeesDetails")
+            Assert.Equal(1, cdsl.RowCount)
         Finally
             Close(screen)
         End Try
