@@ -90,3 +90,20 @@ INSERT INTO zensatro.tblnsdlclfess (ncommonclientnumber, cfeesmaincode, dfromdat
 (1, 'NSDLGEN', DATE '2026-04-01', DATE '2027-03-31'), (2401, 'NSDLGEN', DATE '2026-04-01', DATE '2027-03-31');
 INSERT INTO zensatro.tblcdslclfess (ncommonclientnumber, cfeesmaincode, dfromdate, dtodate) VALUES
 (1, 'CDSLGEN', DATE '2026-04-01', DATE '2027-03-31'), (2401, 'CDSLGEN', DATE '2026-04-01', DATE '2027-03-31');
+
+-- Client brokerage slab verify and transmit (frmLDBrokSlabClientverify, the two menu items of modified brokerage): a
+-- client's L&D brokerage master changed and waiting for its verification (I), and one verified, waiting for its
+-- transmission (V). The table as db/129_reports.sql defines it, with the columns these lists read.
+CREATE TABLE IF NOT EXISTS zensatro.tblldbrokclmast (cldowncode varchar(4000), cfirmnumber varchar(4000),
+    cldintcode varchar(4000), cstatus varchar(1), cmaker varchar(4000), cmakermachineip varchar(4000),
+    cchecker varchar(4000), dverifydate timestamp, ccheckermachineip varchar(4000), dtransmitdate timestamp);
+ALTER TABLE zensatro.tblldbrokclmast ADD COLUMN IF NOT EXISTS cclientname varchar(4000),
+    ADD COLUMN IF NOT EXISTS ncommonclientnumber numeric, ADD COLUMN IF NOT EXISTS dmodifieddate timestamp;
+INSERT INTO zensatro.tblldbrokclmast (cldowncode, cfirmnumber, cldintcode, cstatus, cmaker, cclientname,
+    ncommonclientnumber, dmodifieddate, dverifydate) VALUES
+('OWN2401', 'F01', 'UCC2401', 'I', 'CCMADMIN', 'MEERA KULKARNI', 2401, current_date, NULL),
+('OWN2402', 'F01', 'UCC2402', 'V', 'CCMADMIN', 'ROHAN MEHTA', 2402, current_date, current_date);
+-- Their back office accounts (ldfibs over @cmldlink), in one family.
+INSERT INTO zensatro.ldfibs (firmnumber, code, oowncode, fibsacct, fibstype, family) VALUES
+('F01', 'UCC2401', 'OWN2401', 'MEERA KULKARNI', 'Client', 'FAM24'),
+('F01', 'UCC2402', 'OWN2402', 'ROHAN MEHTA', 'Client', 'FAM24');

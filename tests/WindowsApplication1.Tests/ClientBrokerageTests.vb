@@ -166,4 +166,27 @@ Public Class ClientBrokerageTests
             Close(screen)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Modified brokerage client verification lists the clients whose brokerage master waits for verification, and the
+    ''' transmission those verified, for the dates chosen (today), after Refresh.
+    ''' </summary>
+    <Theory>
+    <InlineData("mnuclverifyforbrokmodification", "OWN2401", "OWN2402")>
+    <InlineData("mnucltransmitbrokmodification", "OWN2402", "OWN2401")>
+    Public Sub ModifiedBrokerageClientsAreListed(item As String, listed As String, notListed As String)
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(item, shown)
+        Try
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBrokVerifyClient")
+            LoginTests.Answering(Sub()
+                                     Raise(Field(Of DevExpress.XtraEditors.DateEdit)(screen, "ddptodt"), "OnValidated", EventArgs.Empty)
+                                     Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                 End Sub)
+            Assert.True(grid.LocateByValue("CLDOWNCODE", listed) >= 0)
+            Assert.True(grid.LocateByValue("CLDOWNCODE", notListed) < 0)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
 End Class
