@@ -9,23 +9,6 @@ Imports DevExpress.Utils
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuIpandBranchMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIpandBranchMaster.ItemClick
-        Dim lcmenuname As String = "LDCtclIPBranch"
-        Dim lcformName As String = ""
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            FrmLdIpAndBranchMaster.MdiParent = Me
-            FrmLdIpAndBranchMaster.Show()
-            mnuIpandBranchMaster.Enabled = False
-        End If
-
-    End Sub
-
     Private Sub mnuIMPKRA_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIMPKRA.ItemClick
         Dim lcmenuname As String = "ImportKraResponce"
         Dim lcformName As String = ""
@@ -142,13 +125,6 @@ Partial Public Class frmMenu
             FrmRalsaRioRegistration.Show()
             mnulduccregistration.Enabled = False
         End If
-    End Sub
-
-    Private Sub mnuldclbrokaudittrailrpt_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokaudittrailrpt.ItemClick
-        Call MainformDisplay()
-        frmAuditLDTrailReports.MdiParent = Me
-        frmAuditLDTrailReports.Show()
-        mnuldclbrokaudittrailrpt.Enabled = False
     End Sub
 
     Private Sub mnuPOAExport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPOAExport.ItemClick

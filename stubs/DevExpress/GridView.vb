@@ -1086,9 +1086,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return GetDataSourceRowIndex(FocusedRowHandle)
         End Function
 
-        Public Sub Focus()
-            Dgv?.Focus()
-        End Sub
+        Public Function Focus() As Boolean
+            Return If(Dgv?.Focus(), False)
+        End Function
 
         Public Function ValidateEditor() As Boolean
             Return PostEditor()
@@ -1250,6 +1250,7 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         FilterPanel
         VScrollBar
         HScrollBar
+        ColumnFilterButton
     End Enum
 
     ''' <summary>What is under a point of a grid view.</summary>
