@@ -189,4 +189,25 @@ Public Class ClientBrokerageTests
             Close(screen)
         End Try
     End Sub
+
+    ''' <summary>On a Branch login the modified brokerage client verification lists the waiting clients through the service's host.</summary>
+    <Fact>
+    Public Sub ClientVerificationListsThroughTheServiceOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuclverifyforbrokmodification", "frmLDBrokSlabClientverify", branch:=True)
+                Dim screen = opened.Screen
+                OtherMastersTests.Doing(Sub()
+                                            Raise(Field(Of DevExpress.XtraEditors.DateEdit)(screen, "ddptodt"), "OnValidated", EventArgs.Empty)
+                                            Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                        End Sub)
+                Assert.True(Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBrokVerifyClient").LocateByValue("CLDOWNCODE", "OWN2401") >= 0)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
 End Class
