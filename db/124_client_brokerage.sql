@@ -107,3 +107,20 @@ INSERT INTO zensatro.tblldbrokclmast (cldowncode, cfirmnumber, cldintcode, cstat
 INSERT INTO zensatro.ldfibs (firmnumber, code, oowncode, fibsacct, fibstype, family) VALUES
 ('F01', 'UCC2401', 'OWN2401', 'MEERA KULKARNI', 'Client', 'FAM24'),
 ('F01', 'UCC2402', 'OWN2402', 'ROHAN MEHTA', 'Client', 'FAM24');
+
+-- Brokerage slab verify (FrmBrokerageSlabverify): the CCM copies of the L&D brokerage masters, a code of each
+-- waiting for its verification (I) once changed; one normal brokerage code waits.
+CREATE TABLE zensatro.tblccmbrokmast (cbrokcode varchar(4000), cbrokname varchar(4000), cstatus varchar(1),
+    cfirmnumber varchar(4000));
+CREATE TABLE zensatro.tblccmdelivery (LIKE zensatro.tblccmbrokmast);
+CREATE TABLE zensatro.tblccmscripconsbrok (LIKE zensatro.tblccmbrokmast);
+CREATE TABLE zensatro.tblccmfowritmast (LIKE zensatro.tblccmbrokmast);
+CREATE TABLE zensatro.tblccmturnmast (LIKE zensatro.tblccmbrokmast);
+CREATE TABLE zensatro.tblccmcarryfwdbrokmast (LIKE zensatro.tblccmbrokmast);
+CREATE TABLE zensatro.tblccmtermbrokmast (cbrokcode varchar(4000), cterminal varchar(4000), cstatus varchar(1),
+    cfirmnumber varchar(4000));
+CREATE TABLE zensatro.tblccmchargesmaster (cchargecode varchar(4000), cdescription varchar(4000), cstatus varchar(1),
+    cfirmnumber varchar(4000));
+CREATE TABLE zensatro.tblccmclscmast (cscripcode varchar(4000), cclicode varchar(4000), cstatus varchar(1),
+    cfirmnumber varchar(4000));
+INSERT INTO zensatro.tblccmbrokmast (cbrokcode, cbrokname, cstatus, cfirmnumber) VALUES ('NB2401', 'NORMAL SLAB 24', 'I', 'F01');

@@ -210,4 +210,23 @@ Public Class ClientBrokerageTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>Brokerage slab verify lists the codes of the chosen brokerage type that wait for verification.</summary>
+    <Fact>
+    Public Sub BrokerageSlabVerifyListsWaitingCodes()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokslabverify", shown)
+        Try
+            Dim type = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lecytevo")
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwVerifyBrokerage")
+            LoginTests.Answering(Sub()
+                                     type.EditValue = "Normal Brokerage"
+                                     Raise(type, "OnValidated", EventArgs.Empty)
+                                     Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                 End Sub)
+            Assert.True(grid.LocateByValue("CBROKCODE", "NB2401") >= 0)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
 End Class
