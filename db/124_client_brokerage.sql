@@ -17,7 +17,7 @@ CREATE TABLE zensatro.tblstockbrokcldetails (drequestdate timestamp, nbrokreques
     crmuser varchar(4000), crmremark varchar(4000), cchuser varchar(4000), cchremark varchar(4000),
     cstatusflag varchar(1), cdeliveryproposedbrokcode varchar(4000), cjobbingproposedbrokcode varchar(4000),
     creject varchar(1), cdeliverycurrbrokcode varchar(4000), cjobbingcurrbrokcode varchar(4000),
-    cautoreject varchar(1), crejectby varchar(4000), drejectdate date, cfilegenerated varchar(1));
+    cautoreject varchar(1), crejectby varchar(4000), drejectdate date, cfilegenerated varchar(1), dpostdate date);
 ALTER TABLE zensatro.tblparameter ADD COLUMN IF NOT EXISTS nbrokcancelldays numeric;
 UPDATE zensatro.tblparameter SET nbrokcancelldays = 3;
 -- The back office's trading calendar (over @cmldlink): the day pnDays trading days (Monday to Friday) after pdDate.
@@ -66,14 +66,14 @@ INSERT INTO zensatro.tblldcljobbingbrok (ncommonclientnumber, cjobbingbrokcode) 
 INSERT INTO zensatro.tbluserlevel (coperator, cuserlevel, cdesignation, cuseremail) VALUES
 ('CBAREAMGR', 'U', 'AM', 'areamanager@localhost');
 INSERT INTO zensatro.tblccmiesubbranch (coperator, cbranchcode, callowdplogin) VALUES ('CBAREAMGR', 'HO', 'Y');
--- A request of client 2402 that every level has passed (yesterday), waiting for its brokerage file; one of 2403
+-- A jobbing reduction of client 2402 that every level has passed (yesterday), waiting for its brokerage file; one of 2403
 -- waiting for its branch head.
 INSERT INTO zensatro.tblstockbrokcldetails (drequestdate, nbrokrequestnumber, cfirmnumber, ncommonclientnumber,
     cusername, ndeliverycurrentbrok, njobbingcurrentbrok, ndeliveryproposedbrok, njobbingproposedbrok, cremark,
     cbranchcode, cbruser, camuser, crmuser, cchuser, cstatusflag, cdeliveryproposedbrokcode, cjobbingproposedbrokcode,
     cdeliverycurrbrokcode, cjobbingcurrbrokcode) VALUES
-(current_date - 1, 0, '', 2402, 'CCMADMIN', 0.25, 0.05, 0.15, 0.02, 'LOYAL CLIENT', 'HO', 'BRHEAD', 'CBAREAMGR',
-    'RMGR', 'CHEAD', 'Y', 'DEL015', 'JOB002', 'DEL025', 'JOB005'),
+(current_date - 1, 0, '', 2402, 'CCMADMIN', 0.25, 0.05, 0, 0.02, 'LOYAL CLIENT', 'HO', 'BRHEAD', 'CBAREAMGR',
+    'RMGR', 'CHEAD', 'Y', ' ', 'JOB002', 'DEL025', 'JOB005'),
 (current_date - 1, 0, '', 2403, 'CCMADMIN', 0.25, 0.05, 0.15, 0, 'HIGH VOLUME', 'HO', ' ', ' ', ' ', ' ', ' ',
     'DEL015', ' ', 'DEL025', 'JOB005');
 

@@ -133,18 +133,28 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
-    ''' <summary>Brokerage file generation lists the requests not yet in a file: the passed one as Passed.</summary>
+    ''' <summary>
+    ''' Brokerage file generation lists the requests not yet in a file (the passed one as Passed); Generate writes the passed
+    ''' requests' proposed codes into the file the user names and marks them generated.
+    ''' </summary>
     <Fact>
-    Public Sub BrokerageFileGenerationListsPassedRequests()
+    Public Sub BrokerageFileGenerationWritesPassedRequests()
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu("mnuBrokFileGen", shown)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "h24-brokerage-reduction.csv")
         Try
+            IO.File.Delete(file)
             Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwMain")
             LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "CmdGetData").PerformClick())
             Dim row = grid.LocateByValue("CTERMINALID", "UCC2402")
             Assert.True(row >= 0)
             Assert.Equal("Passed", grid.GetRowCellValue(row, "STATUS"))
+            ' The passed request reduces only the jobbing brokerage: one file, saved under the name typed.
+            OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdGenerate").PerformClick(), file:=file)
+            Assert.Contains("UCC2402,JOB002,BSE,", IO.File.ReadAllText(file))
+            Assert.Equal("Y", OtherMastersTests.Rows("select cfilegenerated from tblstockbrokcldetails where ncommonclientnumber = 2402").Rows(0)(0))
         Finally
+            IO.File.Delete(file)
             Close(screen)
         End Try
     End Sub

@@ -63,13 +63,13 @@ Public Class OtherMastersTests
                                        Next
                                        f.Close()
                                    ElseIf file IsNot Nothing AndAlso f.GetType().FullName.EndsWith("CommonDialog+DialogForm") Then
-                                       ' The open-file window: the user types the file's path and clicks Open.
+                                       ' The open- or save-file window: the user types the file's path and clicks Open (Save).
                                        shown.Add(f.Text)
                                        Dim all = Descendants(f).ToList()
                                        all.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
                                        ' Clicked after this tick, so that a message the window shows on the way is answered too.
                                        f.BeginInvoke(New MethodInvoker(Sub()
-                                                                           all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")?.PerformClick()
+                                                                           all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save")?.PerformClick()
                                                                            If f.Visible Then f.Close()
                                                                        End Sub))
                                    Else
