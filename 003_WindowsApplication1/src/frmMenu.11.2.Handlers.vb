@@ -37,22 +37,6 @@ Partial Public Class frmMenu
         mnuldcompany.Enabled = False
     End Sub
 
-    Private Sub mnuBrokslabtransmit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokslabtransmit.ItemClick
-        Dim lcmenuname As String = "Brokslabtransmit"
-        Dim lcformName As String = "Brokerage Slab Transmit"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            FrmBrokerageSlabTransmit.MdiParent = Me
-            mnuBrokslabtransmit.Enabled = False
-            FrmBrokerageSlabTransmit.Show()
-        End If
-    End Sub
-
     Private Sub clverifyforretransm_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles clverifyforretransm.ItemClick
         Dim lcmenuname As String = "Transmittedclientverify"
         Dim lcformName As String = "Modified Client Verification"

@@ -239,4 +239,21 @@ Public Class ClientBrokerageTests
             Close(screen)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Brokerage slab transmit (another program's screen) opens from its menu item; its slab types come from TORVEDOR's
+    ''' getBrokerageSlabTransmit, whose SQL names that program's tables, so it shows the program's error and lists none.
+    ''' </summary>
+    <Fact>
+    Public Sub BrokerageSlabTransmitOpensFromItsMenuItem()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokslabtransmit", shown)
+        Try
+            Assert.Equal("FrmBrokerageSlabTransmit", screen.GetType().Name)
+            Assert.True(screen.Visible)
+            Assert.Equal(0, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lecytevo").Properties.DataSource, DataView).Count)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
 End Class
