@@ -1,0 +1,259 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The client brokerage screens (group A2-brokerage-company, its brokerage half) as frmMenu opens them for the seeded
+' user after the HO login, against the local database (db/start.sh, db/124_client_brokerage.sql). Needs an X display.
+Public Class ClientBrokerageTests
+    Private Shared Sub LogIn()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+    End Sub
+
+    ''' <summary>Logs in, clicks the menu item as the user does (frmMenu's own handler opens the screen) and gives the screen and the messages it showed.</summary>
+    Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String)) As Form
+        LogIn()
+        ClientsInDefaultFirm()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        shown = LoginTests.Answering(Sub()
+                                         menu.Show()
+                                         Dim barItem = CType(menu.GetType().GetField("_" & item, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(menu), DevExpress.XtraBars.BarItem)
+                                         barItem.PerformClick()
+                                         Application.DoEvents()
+                                         screen = menu.MdiChildren.Single()
+                                     End Sub)
+        Return screen
+    End Function
+
+    ''' <summary>
+    ''' The seeded clients' L&D firm is the program's default firm (gcdefaultfirm), which no login sets (''); db/129
+    ''' sets every seeded client's firm to F01 after db/124 seeds them, so the tests give theirs back.
+    ''' </summary>
+    Private Shared Sub ClientsInDefaultFirm()
+        Dim execute = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        execute.Invoke(Nothing, {"update tblldcldetails set cfirmnumber = '' where ncommonclientnumber between 2401 and 2403"})
+    End Sub
+
+    Private Shared Sub Close(screen As Form)
+        Dim menu = screen.MdiParent
+        LoginTests.Answering(Sub()
+                                 screen.Dispose()
+                                 menu.Dispose()
+                             End Sub)
+    End Sub
+
+    Private Shared Function Field(Of T)(screen As Form, name As String) As T
+        Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
+    End Function
+
+    <Theory>
+    <InlineData("mnuBrokerageRedem", "FrmBrokerageRedem")>
+    <InlineData("mnuBrokerageRedemconf", "FrmBrokRedemConf")>
+    <InlineData("mnuBrokFileGen", "FrmBrokFileGen")>
+    <InlineData("mnuBrokslabverify", "FrmBrokerageSlabverify")>
+    <InlineData("mnuclverifyforbrokmodification", "frmLDBrokSlabClientverify")>
+    <InlineData("mnucltransmitbrokmodification", "frmLDBrokSlabClientverify")>
+    <InlineData("mnuClientBrokUpdation", "frmClientBrokUpdation")>
+    <InlineData("mnuClientFeesMidification", "FrmClientFeesModification")>
+    Public Sub MenuItemOpensItsScreen(item As String, screen As String)
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu(item, shown)
+        Try
+            Assert.Equal(screen, opened.GetType().Name)
+            Assert.True(opened.Visible)
+            Assert.DoesNotContain(shown, Function(caption) caption.Contains("Application Error"))
+        Finally
+            Close(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Runs the control's own handler of that event (OnValidated, OnValidating, ...) as leaving the box does.</summary>
+    Private Shared Sub Raise(box As Control, handler As String, e As EventArgs)
+        GetType(Control).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Brokerage reduction: a client's terminal id brings its current slabs; a proposed delivery slab with a remark is saved as
+    ''' the client's request (and mailed to its branch's area manager); without a remark the screen refuses the save.
+    ''' </summary>
+    <Fact>
+    Public Sub BrokerageReductionSavesAClientsRequest()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokerageRedem", shown)
+        Try
+            Dim ucc = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtUccCode")
+            Dim deliveryPer = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lePropDelPer")
+            Dim remark = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtRemark")
+            Dim save = Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "CmdSave")
+            LoginTests.Answering(Sub()
+                                     ucc.Text = "UCC2401"
+                                     Raise(ucc, "OnValidated", EventArgs.Empty)
+                                 End Sub)
+            Assert.Equal("MEERA KULKARNI", Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtClientName").Text)
+            Assert.Equal("DEL025", Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtCurDelCode").Text)
+            LoginTests.Answering(Sub()
+                                     deliveryPer.EditValue = 0.15D
+                                     Raise(deliveryPer, "OnValidating", New System.ComponentModel.CancelEventArgs())
+                                 End Sub)
+            Assert.Equal("DEL015", Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtPropDelCode").Text)
+            Const requests = "select cdeliveryproposedbrokcode, ndeliveryproposedbrok, cremark from tblstockbrokcldetails where ncommonclientnumber = 2401"
+            Assert.Equal({screen.Text}, LoginTests.Answering(Sub() save.PerformClick()).Select(Function(caption) caption.Split(":"c)(0)))
+            Assert.Equal(0, OtherMastersTests.Rows(requests).Rows.Count)
+            remark.Text = "LOYAL CLIENT"
+            LoginTests.Answering(Sub() save.PerformClick())
+            Dim saved = OtherMastersTests.Rows(requests)
+            Assert.Equal("DEL015", saved.Rows.Cast(Of DataRow)().Single()("cdeliveryproposedbrokcode"))
+            Assert.Equal(0.15D, CDec(saved.Rows(0)("ndeliveryproposedbrok")))
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>Brokerage reduction passing lists the requests waiting to be passed; one selected and rejected leaves the list, marked rejected.</summary>
+    <Fact>
+    Public Sub BrokerageReductionPassingRejectsARequest()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokerageRedemconf", shown)
+        Try
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwMain")
+            Dim row = grid.LocateByValue("CTERMINALID", "UCC2403")
+            Assert.True(row >= 0)
+            LoginTests.Answering(Sub()
+                                     grid.FocusedRowHandle = row
+                                     grid.SelectRow(row)
+                                     Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdReject").PerformClick()
+                                 End Sub)
+            Assert.Equal("Y", OtherMastersTests.Rows("select creject from tblstockbrokcldetails where ncommonclientnumber = 2403").Rows(0)(0))
+            Assert.True(grid.LocateByValue("CTERMINALID", "UCC2403") < 0)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Brokerage file generation lists the requests not yet in a file (the passed one as Passed); Generate writes the passed
+    ''' requests' proposed codes into the file the user names and marks them generated.
+    ''' </summary>
+    <Fact>
+    Public Sub BrokerageFileGenerationWritesPassedRequests()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokFileGen", shown)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "h24-brokerage-reduction.csv")
+        Try
+            IO.File.Delete(file)
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwMain")
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "CmdGetData").PerformClick())
+            Dim row = grid.LocateByValue("CTERMINALID", "UCC2402")
+            Assert.True(row >= 0)
+            Assert.Equal("Passed", grid.GetRowCellValue(row, "STATUS"))
+            ' The passed request reduces only the jobbing brokerage: one file, saved under the name typed.
+            OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdGenerate").PerformClick(), file:=file)
+            Assert.Contains("UCC2402,JOB002,BSE,", IO.File.ReadAllText(file))
+            Assert.Equal("Y", OtherMastersTests.Rows("select cfilegenerated from tblstockbrokcldetails where ncommonclientnumber = 2402").Rows(0)(0))
+        Finally
+            IO.File.Delete(file)
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>Client fees modification opens on its navigator's first client and shows that client's NSDL and CDSL fee codes.</summary>
+    <Fact>
+    Public Sub ClientFeesModificationShowsAClientsFees()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuClientFeesMidification", shown)
+        Try
+            Dim client = screen.GetType().GetField("mcCommonClient", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen).ToString()
+            Dim nsdl = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwNSDLFeesDetails")
+            Dim expected = OtherMastersTests.Rows("select cfeesmaincode from tblnsdlclfess where ncommonclientnumber = " & client & " order by dtodate").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToList()
+            Assert.NotEmpty(expected)
+            Assert.Equal(expected, Enumerable.Range(0, nsdl.RowCount).Select(Function(i) CStr(nsdl.GetRowCellValue(i, "CFEESMAINCODE"))).ToList())
+            Dim cdsl = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCDSLFeesDetails")
+            Assert.Equal(1, cdsl.RowCount)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Modified brokerage client verification lists the clients whose brokerage master waits for verification, and the
+    ''' transmission those verified, for the dates chosen (today), after Refresh.
+    ''' </summary>
+    <Theory>
+    <InlineData("mnuclverifyforbrokmodification", "OWN2401", "OWN2402")>
+    <InlineData("mnucltransmitbrokmodification", "OWN2402", "OWN2401")>
+    Public Sub ModifiedBrokerageClientsAreListed(item As String, listed As String, notListed As String)
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(item, shown)
+        Try
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBrokVerifyClient")
+            LoginTests.Answering(Sub()
+                                     Raise(Field(Of DevExpress.XtraEditors.DateEdit)(screen, "ddptodt"), "OnValidated", EventArgs.Empty)
+                                     Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                 End Sub)
+            Assert.True(grid.LocateByValue("CLDOWNCODE", listed) >= 0)
+            Assert.True(grid.LocateByValue("CLDOWNCODE", notListed) < 0)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>On a Branch login the modified brokerage client verification lists the waiting clients through the service's host.</summary>
+    <Fact>
+    Public Sub ClientVerificationListsThroughTheServiceOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuclverifyforbrokmodification", "frmLDBrokSlabClientverify", branch:=True)
+                Dim screen = opened.Screen
+                OtherMastersTests.Doing(Sub()
+                                            Raise(Field(Of DevExpress.XtraEditors.DateEdit)(screen, "ddptodt"), "OnValidated", EventArgs.Empty)
+                                            Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                        End Sub)
+                Assert.True(Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBrokVerifyClient").LocateByValue("CLDOWNCODE", "OWN2401") >= 0)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Brokerage slab verify lists the codes of the chosen brokerage type that wait for verification.</summary>
+    <Fact>
+    Public Sub BrokerageSlabVerifyListsWaitingCodes()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokslabverify", shown)
+        Try
+            Dim type = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lecytevo")
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwVerifyBrokerage")
+            LoginTests.Answering(Sub()
+                                     type.EditValue = "Normal Brokerage"
+                                     Raise(type, "OnValidated", EventArgs.Empty)
+                                     Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                 End Sub)
+            Assert.True(grid.LocateByValue("CBROKCODE", "NB2401") >= 0)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Brokerage slab transmit (another program's screen) opens from its menu item; its slab types come from TORVEDOR's
+    ''' getBrokerageSlabTransmit, whose SQL names that program's tables, so it shows the program's error and lists none.
+    ''' </summary>
+    <Fact>
+    Public Sub BrokerageSlabTransmitOpensFromItsMenuItem()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokslabtransmit", shown)
+        Try
+            Assert.Equal("FrmBrokerageSlabTransmit", screen.GetType().Name)
+            Assert.True(screen.Visible)
+            Assert.Equal(0, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lecytevo").Properties.DataSource, DataView).Count)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+End Class
