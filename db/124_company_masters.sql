@@ -81,3 +81,21 @@ BEGIN
   END LOOP;
   oresult := CASE WHEN icuact = 'I' THEN '99~Record Saved Successfully' ELSE '99~Record Updated Successfully' END;
 END $$;
+
+-- CDSL Company Master: the CDSL DP's company record (dpcdsl.cdsl_company over @cmcdsllink), which its Save writes
+-- column by column (the columns are the names its fields carry); its list and record queries are TORVEDOR's
+-- builders over the hidden string table (getCDSLCompany), so its list stays empty.
+CREATE TABLE zensatro.cdsl_company (dp_id varchar(8), company_name varchar(100), add1 varchar(100), add2 varchar(100),
+    add3 varchar(100), city varchar(50), state varchar(50), zip_code varchar(10), phone varchar(30), fax varchar(30),
+    e_mail varchar(100), sebi_no varchar(30), pan_no varchar(10), reg_no varchar(30), reg_date varchar(20),
+    web_site varchar(100), state_control_no numeric);
+
+-- NSDL Company Master: the NSDL DP's companies and the cities they name; its code check reads the DP ids as
+-- NSDLDP_[link].
+CREATE TABLE zensatro.company_nsdl (compcode varchar(8), comp_name varchar(100), compadd1 varchar(100),
+    compadd2 varchar(100), city_code varchar(10), state_code varchar(10), pincode varchar(10), compstateid varchar(10),
+    pan_no varchar(10), registrationno varchar(30), registrationdate varchar(20), compid varchar(10),
+    vf_bhavcopy char(1), creditauto char(1), debitauto char(1), clearing_corpo char(1), demat_rec_corpo char(1),
+    generate_demat_id char(1), print_dpid1 char(1), margin_corpo char(1), vf_auto char(1), eds_allw_flg char(1));
+CREATE TABLE zensatro.citymast_nsdl (city_code varchar(10), state_code varchar(10), state_descr varchar(50));
+CREATE VIEW zensatro.nsdldp_cmnsdllink AS SELECT compcode AS dpid FROM zensatro.company_nsdl;

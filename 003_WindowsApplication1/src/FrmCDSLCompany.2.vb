@@ -225,7 +225,7 @@ Partial Public Class FrmCDSLCompany
 
 
         LObjResult = objInsertCommand.perform_InsertCommand_Recordset(mCSMASTERTABLE, LarrFields, goCcmConnection, goCcmTransaction, gsLoginUser(0), 1)
-        If LObjResult.Substring(0, 2) = "" Then
+        If LObjResult.Substring(0, 2) = "99" Then
             pcSavedSqlStr = LObjResult.Substring(2, LObjResult.Length - 2).Trim()
         Else
             pcSavedSqlStr = LObjResult
@@ -239,7 +239,7 @@ Partial Public Class FrmCDSLCompany
 
     Private Function CheckEmptyField(ByVal poControl As Object, ByVal pcMessage As String) As Boolean
         ' A value of only whitespace counts as empty.
-        If poControl.EditValue.Trim().Equals(String.Empty) Then
+        If Convert.ToString(poControl.EditValue).Trim().Equals(String.Empty) Then
             moCcmTooltip.ShowToolTip(poControl, pcMessage, SystemIcons.Exclamation.ToBitmap(), ToolTipLocation.LeftCenter, True)
             Return False
         End If

@@ -38,7 +38,7 @@ Partial Public Class FrmCDSLCompany
     Public Overrides Sub FillDNFillDisplay()
         Dim lcSqlString As String
         lcSqlString = lobjCDSLMasterDetails.getCDSLCompany(pcDbConnection, CDSLCompanyEnum.FillDcDesc, "", CcmOpMode)
-        FillDNFillDisplay(lcSqlString, New String() {pcGridColdpComp}, , CcmOpMode)
+        FillDNFillDisplay(lcSqlString, New String() {pcGridColdpComp}, Nothing, CcmOpMode)
 
     End Sub
 

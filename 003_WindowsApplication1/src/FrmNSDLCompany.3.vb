@@ -32,7 +32,7 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
             ' e.g. "C01|Name|Addr1||CITY|400001|...", where an empty compadd2 leaves two pipes
             ' together. The "(+)" outer join keeps company rows that have no matching city, and
             ' their compstatedescr comes back null.
-            lcQuery = "select CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(a.compcode,'|'),a.comp_name),'|'),a.compadd1) " & _
+            lcQuery = "select CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(a.compcode,'|'),a.comp_name),'|'),a.compadd1) " & _
                        ",'|'),COALESCE(a.compadd2,'')) ,'|'),a.city_code),'|'),a.PINCODE),'|'),a.compstateid),'|'),a.pan_no),'|'),COALESCE(a.registrationno,'')),'|'),COALESCE(a.registrationdate,'')),'|'),a.compid),'|'),a.vf_bhavcopy),'|'),a.creditauto),'|'),a.debitauto), " & _
                        " '|'),a.clearing_corpo) ,'|'),a.demat_rec_corpo) ,'|'),a.generate_demat_id),'|'),a.print_dpid1),'|'),a.margin_corpo) ,'|'),a.vf_auto) ,'|'),a.eds_allw_flg) as displaystr, " & _
                        " a.compcode, a.comp_name, a.compadd1, a.compadd2, a.city_code, a.state_code, a.pincode,a.compstateid, b.state_descr || ' ( ' || b.state_Code || ')' as compstatedescr, a.pan_no, " & _
@@ -76,7 +76,7 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
 
         ' This repeats the default query from GetDisplayQuery with the order-by added before
         ' encryption. Keep both column lists in step.
-        Dim lcQuery As String = "select CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(a.compcode,'|'),a.comp_name),'|'),a.compadd1) " & _
+        Dim lcQuery As String = "select CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(CONCAT(a.compcode,'|'),a.comp_name),'|'),a.compadd1) " & _
                        ",'|'),COALESCE(a.compadd2,'')) ,'|'),a.city_code),'|'),a.PINCODE),'|'),a.compstateid),'|'),a.pan_no),'|'),COALESCE(a.registrationno,'')),'|'),COALESCE(a.registrationdate,'')),'|'),a.compid),'|'),a.vf_bhavcopy),'|'),a.creditauto),'|'),a.debitauto), " & _
                        " '|'),a.clearing_corpo) ,'|'),a.demat_rec_corpo) ,'|'),a.generate_demat_id),'|'),a.print_dpid1),'|'),a.margin_corpo) ,'|'),a.vf_auto) ,'|'),a.eds_allw_flg) as displaystr, " & _
                        " a.compcode, a.comp_name, a.compadd1, a.compadd2, a.city_code, a.state_code, a.pincode,a.compstateid, b.state_descr || ' ( ' || b.state_Code || ')' as compstatedescr, a.pan_no, " & _

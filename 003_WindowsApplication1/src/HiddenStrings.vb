@@ -163,3 +163,12 @@ Namespace Global
         End Function
     End Class
 End Namespace
+
+Namespace Global
+    ''' <summary>FrmCDSLCompany's designer reads its captions as EncodedText.Decode(n): the string at offset n.</summary>
+    Public NotInheritable Class EncodedText
+        Public Shared Function Decode(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
+End Namespace

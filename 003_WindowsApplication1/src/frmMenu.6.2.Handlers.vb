@@ -2,24 +2,6 @@ Imports DevExpress.XtraBars
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuCDSLComp_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCDSLComp.ItemClick
-        MainformDisplay()
-        FrmCDSLCompany.MdiParent = Me
-        FrmCDSLCompany.Show()
-        ' Each menu item is disabled after its form is shown, so further clicks cannot open that
-        ' form again. Every handler here follows the same pattern.
-        mnuCDSLComp.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLComp_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnunsdlcomp.ItemClick
-        MainformDisplay()
-        FrmNSDLCompany.MdiParent = Me
-        FrmNSDLCompany.Show()
-        mnunsdlcomp.Enabled = False
-
-
-    End Sub
-
     Private Sub mnuSendFranking_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuSendFranking.ItemClick
         If Not Checkrole("SendFranking", "") Then Exit Sub
         ' This is set only after the role check passes and before the franking form opens, so a

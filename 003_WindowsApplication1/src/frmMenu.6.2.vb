@@ -126,4 +126,22 @@ Partial Public Class frmMenu
         mnuutitaxsubstatus.Enabled = False
     End Sub
 
+    Private Sub mnuCDSLComp_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCDSLComp.ItemClick
+        MainformDisplay()
+        FrmCDSLCompany.MdiParent = Me
+        FrmCDSLCompany.Show()
+        ' Each menu item is disabled after its form is shown, so further clicks cannot open that
+        ' form again. Every handler here follows the same pattern.
+        mnuCDSLComp.Enabled = False
+    End Sub
+
+    Private Sub mnuNSDLComp_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnunsdlcomp.ItemClick
+        MainformDisplay()
+        FrmNSDLCompany.MdiParent = Me
+        FrmNSDLCompany.Show()
+        mnunsdlcomp.Enabled = False
+
+
+    End Sub
+
 End Class

@@ -1024,6 +1024,14 @@ Namespace DevExpress.XtraLayout
         AlignInLayoutControl
     End Enum
 
+    Public Enum TextAlignModeGroup
+        UseParentOptions
+        AlignLocal
+        AlignWithChildren
+        AutoSize
+        CustomSize
+    End Enum
+
     Public Enum TextLocation
         [Default]
         Top
@@ -1169,10 +1177,8 @@ Namespace DevExpress.XtraLayout
 
     ''' <summary>A group of items; the root group holds the whole layout.</summary>
     Public Class LayoutControlGroup
-        Inherits BaseLayoutItem
+        Inherits LayoutItemContainer
         Public ReadOnly Property Items As New LayoutItemCollection
-        Public ReadOnly Property AppearanceGroup As New AppearanceObject
-        Public ReadOnly Property AppearanceTabPage As New XtraTab.PageAppearance
         Public Property CaptionImage As Image
         Public Property CaptionImageIndex As Integer = -1
         Public Property HeaderButtonsLocation As Global.DevExpress.Utils.GroupElementLocation
@@ -1244,6 +1250,11 @@ Namespace DevExpress.XtraLayout
     End Class
 
     Public Class TabbedControlGroup
+        Inherits TabbedGroup
+    End Class
+
+    ''' <summary>The base of the tabbed groups: its tab pages and the one shown.</summary>
+    Public Class TabbedGroup
         Inherits LayoutControlGroup
         Public ReadOnly Property TabPages As New LayoutItemCollection
         Public Property SelectedTabPage As LayoutControlGroup
@@ -1263,12 +1274,11 @@ Namespace DevExpress.XtraLayout
         Public Property MultiLine As DefaultBoolean
     End Class
 
-    Public Class TabbedGroup
-        Inherits TabbedControlGroup
-    End Class
-
+    ''' <summary>The base of the layout groups, with their appearances.</summary>
     Public Class LayoutItemContainer
-        Inherits LayoutControlGroup
+        Inherits BaseLayoutItem
+        Public ReadOnly Property AppearanceGroup As New AppearanceObject
+        Public ReadOnly Property AppearanceTabPage As New XtraTab.PageAppearance
     End Class
 
     Public Enum SizeConstraintsType

@@ -461,5 +461,10 @@ Namespace DevExpress.XtraGrid.Views.Base
         Protected Sub RaiseMouseLeave(e As EventArgs)
             RaiseEvent MouseLeave(Me, e)
         End Sub
+        ''' <summary>Fits the columns to their contents: a grid view fits its own columns.</summary>
+        Public Sub BestFitColumns()
+            Dim loGridView = TryCast(Me, DevExpress.XtraGrid.Views.Grid.GridView)
+            If loGridView IsNot Nothing Then loGridView.BestFitColumns()
+        End Sub
     End Class
 End Namespace

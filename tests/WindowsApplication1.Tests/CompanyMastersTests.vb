@@ -137,4 +137,77 @@ Public Class CompanyMastersTests
             Rows("delete from directclientsinfo where oowncode = 'DC7701'")
         End Try
     End Sub
+    ''' <summary>Clicks a button of the screen's menu bar (mnuBarAutomate), answering its messages with Yes.</summary>
+    Private Shared Function Press(screen As Form, button As String) As List(Of String)
+        Dim any = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+        Dim holder = screen.GetType().GetProperty("mnuBarAutomate", any).GetValue(screen)
+        Dim bar = CType(holder.GetType().GetProperty("brMainMenu", any).GetValue(holder), DevExpress.XtraBars.BarManager)
+        Dim item = bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = button)
+        Return OtherMastersTests.Doing(Sub() item.PerformClick())
+    End Function
+
+    ''' <summary>The screen's tips, as the user reads them beside its boxes.</summary>
+    Private Shared Function Tips(screen As Form) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim tooltip As DevExpress.Utils.ToolTipController = screen.GetType().GetField("moCcmTooltip").GetValue(screen)
+        AddHandler tooltip.BeforeShow, Sub(s, e) shown.Add(e.ToolTip.Trim())
+        Return shown
+    End Function
+
+    ''' <summary>
+    ''' CDSL Company Master: Save with no DP id shows the screen's message beside it; a company with its address, PAN
+    ''' and registration is written to the CDSL company table. Its list is TORVEDOR's hidden query, so it shows none.
+    ''' </summary>
+    <Fact>
+    Public Sub CdslCompanyMasterSavesACompany()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuCDSLComp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(menu)
+        Dim opening = OtherMastersTests.Doing(Sub() item.PerformClick())
+        Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmCDSLCompany" AndAlso Not f.IsDisposed)
+        Dim opened = (screen, item)
+        Try
+            Assert.True(opening.Count = 0, String.Join("||", opening))
+            Dim shownTips = Tips(screen)
+            Dim added = Press(screen, "Add")
+            Dim refused = Press(screen, "Save")
+            Assert.True(shownTips.Contains("Company Id can not be left blank"), String.Join("|", added.Concat(refused).Concat(shownTips)))
+
+            OtherMastersTests.Type(screen, "ntxtDpId", "12099900")
+            OtherMastersTests.Type(screen, "ctxtCompName", "CCM CDSL DP")
+            OtherMastersTests.Type(screen, "ctxtAdd1", "Nariman Point")
+            Dim location = screen.GetType().GetField("moLocCombo").GetValue(screen)
+            CType(location.TxtEditCity, Control).Text = "Mumbai"
+            CType(location.TxtEditState, Control).Text = "Maharashtra"
+            OtherMastersTests.Type(screen, "ntxtPincode", "400021")
+            OtherMastersTests.Type(screen, "ctxtPanNo", "AAACC1234C")
+            Dim saved = Press(screen, "Save")
+            Assert.True(saved.Contains("Record Saved Successfully"), String.Join("|", saved.Concat(shownTips)))
+            Assert.Equal({"CCM CDSL DP|Mumbai|AAACC1234C"}, Column("select company_name || '|' || city || '|' || pan_no from cdsl_company where dp_id = '12099900'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+            Rows("delete from cdsl_company where dp_id = '12099900'")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' NSDL Company Master opens from its menu item on its company list (company_nsdl) and, on Save with no DP id,
+    ''' shows the screen's message beside it.
+    ''' </summary>
+    <Fact>
+    Public Sub NsdlCompanyMasterOpensAndAsksForTheDpId()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnunsdlcomp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(menu)
+        Dim opening = OtherMastersTests.Doing(Sub() item.PerformClick())
+        Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmNSDLCompany" AndAlso Not f.IsDisposed)
+        Try
+            Assert.True(opening.Count = 0, String.Join("||", opening))
+            Dim shownTips = Tips(screen)
+            Dim added = Press(screen, "Add")
+            Dim refused = Press(screen, "Save")
+            Assert.True(shownTips.Contains("DP Id can not be left blank"), String.Join("|", added.Concat(refused).Concat(shownTips)))
+        Finally
+            OtherMastersTests.Leave((screen, item))
+        End Try
+    End Sub
+
 End Class
