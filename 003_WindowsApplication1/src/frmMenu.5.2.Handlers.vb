@@ -25,13 +25,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoRegion.Enabled = False
     End Sub
 
-    Private Sub mnuNorbenoDSA_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDSA.ItemClick
-        MainformDisplay()
-        frmidbidsamast.MdiParent = Me
-        frmidbidsamast.Show()
-        Me.mnuNorbenoDSA.Enabled = False
-    End Sub
-
     Private Sub mnuidbisourcebankbranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebankbranch.ItemClick
         MainformDisplay()
         frmidbisourcebkbrmast.MdiParent = Me
@@ -78,27 +71,6 @@ Partial Public Class frmMenu
         frmidbifranchiseemast.MdiParent = Me
         frmidbifranchiseemast.Show()
         Me.mnuNorbenoFranchisee.Enabled = False
-    End Sub
-
-    Private Sub mnuNorbenoTeamLeaderAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamLeaderAgent.ItemClick
-        MainformDisplay()
-        frmidbiteamleaderagentmast.MdiParent = Me
-        frmidbiteamleaderagentmast.Show()
-        Me.mnuNorbenoTeamLeaderAgent.Enabled = False
-    End Sub
-
-    Private Sub mnuNorbenoAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoAgent.ItemClick
-        MainformDisplay()
-        frmidbiagentmast.MdiParent = Me
-        frmidbiagentmast.Show()
-        Me.mnuNorbenoAgent.Enabled = False
-    End Sub
-
-    Private Sub mnuNorbenoDealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDealer.ItemClick
-        MainformDisplay()
-        frmidbidealermast.MdiParent = Me
-        frmidbidealermast.Show()
-        Me.mnuNorbenoDealer.Enabled = False
     End Sub
 
 

@@ -406,6 +406,34 @@ Partial Public Class frmMenu
         Me.mnuNorbenoICMSDst.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoAgent.ItemClick
+        MainformDisplay()
+        frmidbiagentmast.MdiParent = Me
+        frmidbiagentmast.Show()
+        Me.mnuNorbenoAgent.Enabled = False
+    End Sub
+
+    Private Sub mnuNorbenoDSA_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDSA.ItemClick
+        MainformDisplay()
+        frmidbidsamast.MdiParent = Me
+        frmidbidsamast.Show()
+        Me.mnuNorbenoDSA.Enabled = False
+    End Sub
+
+    Private Sub mnuNorbenoTeamLeaderAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoTeamLeaderAgent.ItemClick
+        MainformDisplay()
+        frmidbiteamleaderagentmast.MdiParent = Me
+        frmidbiteamleaderagentmast.Show()
+        Me.mnuNorbenoTeamLeaderAgent.Enabled = False
+    End Sub
+
+    Private Sub mnuNorbenoDealer_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoDealer.ItemClick
+        MainformDisplay()
+        frmidbidealermast.MdiParent = Me
+        frmidbidealermast.Show()
+        Me.mnuNorbenoDealer.Enabled = False
+    End Sub
+
 
     Private Sub mnucompparameter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucompparameter.ItemClick
         ' This mirrors mnCompany_ItemClick: the same group of items is disabled, with the
