@@ -83,12 +83,64 @@ BEGIN
 END $$;
 
 -- CDSL Company Master: the CDSL DP's company record (dpcdsl.cdsl_company over @cmcdsllink), which its Save writes
--- column by column (the columns are the names its fields carry); its list and record queries are TORVEDOR's
--- builders over the hidden string table (getCDSLCompany), so its list stays empty.
+-- column by column (the columns are the names its fields carry) through sp_insertcommand; its list and record
+-- queries are TORVEDOR's builders over the hidden string table (getCDSLCompany), so its list stays empty.
 CREATE TABLE zensatro.cdsl_company (dp_id varchar(8), company_name varchar(100), add1 varchar(100), add2 varchar(100),
     add3 varchar(100), city varchar(50), state varchar(50), zip_code varchar(10), phone varchar(30), fax varchar(30),
     e_mail varchar(100), sebi_no varchar(30), pan_no varchar(10), reg_no varchar(30), reg_date varchar(20),
     web_site varchar(100), state_control_no numeric);
+
+-- Its save (the other program's insert command): the fields one a line, the first the key column's name, each other
+-- one a column's name followed by its value, "[level]_cucat[mode]" the mode (I add, U edit, D delete).
+CREATE OR REPLACE PROCEDURE zensatro.sp_insertcommand(OUT oresult varchar, IN ictable varchar, IN icfields varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  f text;
+  c text;
+  keycol text;
+  keyval text;
+  mode text := 'I';
+  n int;
+  cols text[] := '{}';
+  vals text[] := '{}';
+BEGIN
+  FOREACH f IN ARRAY string_to_array(icfields, E'\n') LOOP
+    IF keycol IS NULL THEN
+      keycol := lower(f);
+    ELSIF f ~* '^[a-z]+_cucat' THEN
+      mode := regexp_replace(f, '^[A-Za-z]+_cucat', '');
+    ELSE
+      SELECT column_name INTO c FROM information_schema.columns
+       WHERE table_schema = 'zensatro' AND table_name = lower(ictable) AND left(lower(f), length(column_name)) = column_name
+       ORDER BY length(column_name) DESC LIMIT 1;
+      IF c IS NOT NULL THEN
+        cols := cols || c;
+        vals := vals || nullif(trim(substr(f, length(c) + 1)), '');
+      END IF;
+    END IF;
+  END LOOP;
+  keyval := vals[array_position(cols, keycol)];
+  IF keyval IS NULL THEN
+    oresult := '98' || keycol || ' can not be left blank';
+  ELSIF mode = 'D' THEN
+    EXECUTE format('DELETE FROM zensatro.%I WHERE %I = %L', lower(ictable), keycol, keyval);
+    oresult := '99Record Deleted Successfully';
+  ELSIF mode = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM zensatro.%I WHERE %I = %L', lower(ictable), keycol, keyval) INTO n;
+    IF n > 0 THEN
+      oresult := '98' || keyval || ' exists already';
+      RETURN;
+    END IF;
+    EXECUTE format('INSERT INTO zensatro.%I (%s) VALUES (%s)', lower(ictable),
+      (SELECT string_agg(quote_ident(x), ', ') FROM unnest(cols) AS x),
+      (SELECT string_agg(quote_nullable(v), ', ') FROM unnest(vals) AS v));
+    oresult := '99Record Saved Successfully';
+  ELSE
+    EXECUTE format('UPDATE zensatro.%I SET %s WHERE %I = %L', lower(ictable),
+      (SELECT string_agg(format('%I = %L', x, v), ', ') FROM unnest(cols, vals) AS t(x, v)), keycol, keyval);
+    oresult := '99Record Updated Successfully';
+  END IF;
+END $$;
 
 -- NSDL Company Master: the NSDL DP's companies and the cities they name; its code check reads the DP ids as
 -- NSDLDP_[link].

@@ -174,46 +174,16 @@ Partial Public Class FrmCDSLCompany
 End Class
 
 ''' <summary>
-''' The CDSL company master's save: each field comes as its column's name followed by its value, the first as the
-''' key column, and "[level]_cucat[mode]" as the screen's mode (I add, U edit, D delete). The record is written to the
-''' table, and the answer is "99" and the message, or the error.
+''' The CDSL company master's save (the other program's insert command): each field comes as its column's name
+''' followed by its value, the first as the key column, and "[level]_cucat[mode]" as the screen's mode (I add, U edit,
+''' D delete). The fields go to ZENSATRO.SP_INSERTCOMMAND, which writes the record to the table; its answer is "99"
+''' and the message, or the error.
 ''' </summary>
 Public NotInheritable Class InsertCommand
     Public Function perform_InsertCommand_Recordset(ByVal pcTable As String, ByVal paFields As ArrayList, ByVal poConnection As Object,
                                                     ByVal poTransaction As Object, ByVal pcUser As String, ByVal pnOption As Integer) As String
-        Dim lcKey As String = CStr(paFields(0))
-        Dim loColumns As DataTable = GetDataTable("select column_name from information_schema.columns where table_name = '" & pcTable.ToLower().Replace("'", "''") & "'")
-        Dim lcNames = loColumns.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).OrderByDescending(Function(c) c.Length).ToList()
-        Dim lcMode As String = "I"
-        Dim loValues As New Dictionary(Of String, String)
-        For Each lcField As String In paFields.Cast(Of String)().Skip(1)
-            If Regex.IsMatch(lcField, "^[A-Za-z]+_cucat", RegexOptions.IgnoreCase) Then
-                lcMode = Regex.Replace(lcField, "^[A-Za-z]+_cucat", "", RegexOptions.IgnoreCase)
-                Continue For
-            End If
-            Dim lcColumn = lcNames.FirstOrDefault(Function(c) lcField.StartsWith(c, StringComparison.OrdinalIgnoreCase))
-            If lcColumn IsNot Nothing Then loValues(lcColumn) = lcField.Substring(lcColumn.Length)
-        Next
-        Dim lcKeyColumn = lcNames.FirstOrDefault(Function(c) c.Equals(lcKey, StringComparison.OrdinalIgnoreCase))
-        If lcKeyColumn Is Nothing OrElse Not loValues.ContainsKey(lcKeyColumn) Then Return "98" & lcKey & " is not a column of " & pcTable
-        Dim lcKeyValue = "'" & loValues(lcKeyColumn).Replace("'", "''") & "'"
-        Dim lcSql As String
-        Dim lcMessage As String
-        If lcMode = "D" Then
-            lcSql = "delete from " & pcTable & " where " & lcKeyColumn & " = " & lcKeyValue
-            lcMessage = "Record Deleted Successfully"
-        ElseIf lcMode = "I" Then
-            If GetDataTable("select 1 from " & pcTable & " where " & lcKeyColumn & " = " & lcKeyValue).Rows.Count > 0 Then Return "98" & lcKeyValue & " exists already"
-            lcSql = "insert into " & pcTable & " (" & String.Join(", ", loValues.Keys) & ") values (" &
-                    String.Join(", ", loValues.Values.Select(Function(v) If(v.Trim() = "", "null", "'" & v.Replace("'", "''") & "'"))) & ")"
-            lcMessage = "Record Saved Successfully"
-        Else
-            lcSql = "update " & pcTable & " set " & String.Join(", ", loValues.Select(Function(kv) kv.Key & " = " & If(kv.Value.Trim() = "", "null", "'" & kv.Value.Replace("'", "''") & "'"))) &
-                    " where " & lcKeyColumn & " = " & lcKeyValue
-            lcMessage = "Record Updated Successfully"
-        End If
-        Dim lcResult As String = LD_Execute(lcSql)
-        Return If(lcResult.StartsWith("01"), lcResult, "99" & lcMessage)
+        Dim loParams As New ArrayList From {"oresult¥O¥C¥", "ictable¥I¥C¥" & pcTable, "icfields¥I¥C¥" & String.Join(vbLf, paFields.Cast(Of String)())}
+        Return CStr(LD_ExecProcedure("ZENSATRO.SP_INSERTCOMMAND", loParams, pcUser, gcUserPass, gcDataString(0), pnOption))
     End Function
 End Class
 
