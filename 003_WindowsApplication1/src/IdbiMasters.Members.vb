@@ -577,3 +577,177 @@ Partial Public Class frmidbiagentmast
         End With
     End Sub
 End Class
+
+Partial Public Class frmidbifranchiseemast
+    ''' <summary>
+    ''' Builds the screen and joins its handlers, which its pieces write without Handles clauses, to their events:
+    ''' the toolbar's, the navigator's, the help key of each field and the checks as the user leaves a field.
+    ''' </summary>
+    Public Sub New()
+        WaitForm.Instance("Loading...", Me) = True
+        InitializeComponent()
+        moLDToolBar = New LDToolBar
+        moDataTable = New DataTable
+        moLdcommFunc = New LDcommonFunctions
+        AddHandler frmDelete, AddressOf frmidbifranchiseemast_frmDelete
+        AddHandler frmEdit, AddressOf frmidbifranchiseemast_frmEdit
+        AddHandler frmExit, AddressOf frmidbifranchiseemast_frmExit
+        AddHandler frmRefresh, AddressOf frmidbifranchiseemast_frmRefresh
+        AddHandler frmSave, AddressOf frmidbifranchiseemast_frmSave
+        AddHandler frmFind, AddressOf frmidbifranchiseemast_frmFind
+        AddHandler frmExcel, AddressOf frmidbifranchiseemast_frmExcel
+        AddHandler DNFillDisplay.ButtonClick, AddressOf DNFillDisplay_ButtonClick
+        For Each loControl As Control In {ctxtFranchiseeCode, ctxtFranchiseeName, leRegionCode, leBranchCode, ctxtAddress1, ctxtAddress2, ctxtAddress3, leCityMast,
+                                         ctxtPinCode, leStateMast, ctxtCountry, ctxtPhonenumber, ctxtFaxnumber, ctxtMobileNumber, chkSendSMS, ctxtEmailID, ctxtContactPerson}
+            AddHandler loControl.KeyDown, AddressOf ctxtFranchiseeCode_KeyDown
+        Next
+        AddHandler ctxtFranchiseeCode.Leave, AddressOf ctxtFranchiseeCode_Leave
+        AddHandler ctxtFranchiseeName.Leave, AddressOf ctxtFranchiseeName_Leave
+        AddHandler leRegionCode.LostFocus, AddressOf leRegionCode_LostFocus
+        AddHandler leRegionCode.Leave, AddressOf leRegionCode_Leave
+        AddHandler leBranchCode.LostFocus, AddressOf leBranchCode_LostFocus
+        AddHandler leBranchCode.Leave, AddressOf leBranchCode_Leave
+        AddHandler ctxtPinCode.Leave, AddressOf ctxtPinCode_Leave
+        AddHandler SizeChanged, AddressOf frmidbifranchiseemast_SizeChanged
+        AddHandler KeyDown, AddressOf frmidbifranchiseemast_KeyDown
+    End Sub
+
+    Private Sub frmidbifranchiseemast_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not IsExiting Then e.Cancel = True
+    End Sub
+
+    ''' <summary>Builds the toolbar, fills the navigator and the look-ups and shows the first franchisee, read-only.</summary>
+    Private Sub frmidbifranchiseemast_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        moLdcommFunc.LD_DisableCloseButton(Me.Handle)
+        For Each loLookUp In {leRegionCode, leBranchCode, leCityMast, leStateMast}
+            loLookUp.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        Next
+        Me.Top = 0
+        Me.Left = 0
+        Try
+            moLDToolBar.LD_ToolBar(Me, brMainMenu, Bar1, New ArrayList From {"&Add$0", "&Edit$1", "&Delete$2", "&Save$3", "Ex&cel$4", "Sear&ch$5", "&Browse$6", "E&xit$7"})
+            FillDNFillDisplay()
+            FillComboBox()
+            If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0)(0).ToString)
+            moLdcommFunc.LD_EnableChange(Me, False)
+            For Each loItem As Object In brMainMenu.Items
+                loItem.enabled = loItem.name <> "Save"
+            Next
+            WaitForm.Instance("Loading...") = False
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    Private Sub FillDNFillDisplay()
+        Try
+            Dim lcErr As String = ""
+            moDataTable = LD_DataTable(" Select tblidbifranchisee.cFranchiseecode as cFranchiseecode From tblidbifranchisee tblidbifranchisee Order by tblidbifranchisee.cFranchiseecode ", gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then
+                XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                Exit Sub
+            End If
+            If moDataTable.Rows.Count > 0 Then DNFillDisplay.DataSource = moDataTable.DefaultView
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Loads one franchisee by code, with its region's and branch's names; no match leaves the form as it was.</summary>
+    Private Sub DisplayRecords(ByVal Lcstr As String)
+        Try
+            Dim lcErr As String = ""
+            Dim lcQuery As String = ""
+            If Lcstr = Nothing Then Exit Sub
+            lcQuery &= " Select tblidbifranchisee.cFranchiseecode as cFranchiseecode, tblidbifranchisee.cFranchiseename as cFranchiseename, "
+            lcQuery &= " tblidbifranchisee.cRegioncode as CREGIONCODE, tblidbiregion.cRegionname as CREGIONNAME, tblidbifranchisee.cBranchcode as CSBRCODE, "
+            lcQuery &= " tblidbisourcebr.cSbrname as CSBRNAME, tblidbifranchisee.cAddress1 as cAddress1, tblidbifranchisee.cAddress2 as cAddress2, "
+            lcQuery &= " tblidbifranchisee.cAddress3 as cAddress3, tblidbifranchisee.cCity as cCity, tblidbifranchisee.cState as cState, "
+            lcQuery &= " tblidbifranchisee.cPin as cPin, tblidbifranchisee.cCountry as cCountry, tblidbifranchisee.cPhonenumber as cPhonenumber, "
+            lcQuery &= " tblidbifranchisee.cFaxnumber as cFaxnumber, tblidbifranchisee.cMobilenumber as cMobilenumber, tblidbifranchisee.cSendsms as cSendsms, "
+            lcQuery &= " tblidbifranchisee.cEmailaddress as cEmailaddress, tblidbifranchisee.cContactperson as cContactperson "
+            lcQuery &= " From tblidbifranchisee tblidbifranchisee, tblidbiregion tblidbiregion, tblidbisourcebr tblidbisourcebr "
+            lcQuery &= " Where tblidbifranchisee.cRegioncode = tblidbiregion.cRegioncode(+) and tblidbifranchisee.cBranchcode = tblidbisourcebr.cSbrcode(+) "
+            ' The program's data call takes no bind values (HO and Branch alike): the code's quotes are doubled.
+            lcQuery &= " and tblidbifranchisee.cFranchiseecode = '" & Lcstr.Trim.Replace("'", "''") & "' "
+            Dim dt As DataTable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            If dt.Rows.Count = 0 Then Exit Sub
+            ctxtFranchiseeCode.Text = Trim(dt(0).Item("cFranchiseecode").ToString)
+            ctxtFranchiseeName.Text = Trim(dt(0).Item("cFranchiseename").ToString)
+            leRegionCode.Text = Trim(dt(0).Item("CREGIONCODE").ToString)
+            ctxtRegionName.Text = Trim(dt(0).Item("CREGIONNAME").ToString)
+            leBranchCode.Text = Trim(dt(0).Item("CSBRCODE").ToString)
+            ctxtBranchName.Text = Trim(dt(0).Item("CSBRNAME").ToString)
+            ctxtAddress1.Text = Trim(dt(0).Item("cAddress1").ToString)
+            ctxtAddress2.Text = Trim(dt(0).Item("cAddress2").ToString)
+            ctxtAddress3.Text = Trim(dt(0).Item("cAddress3").ToString)
+            leCityMast.Text = Trim(dt(0).Item("cCity").ToString)
+            ctxtPinCode.Text = Trim(dt(0).Item("cPin").ToString)
+            leStateMast.Text = Trim(dt(0).Item("cState").ToString)
+            ctxtCountry.Text = Trim(dt(0).Item("cCountry").ToString)
+            ctxtPhonenumber.Text = Trim(dt(0).Item("cPhonenumber").ToString)
+            ctxtFaxnumber.Text = Trim(dt(0).Item("cFaxnumber").ToString)
+            ctxtMobileNumber.Text = Trim(dt(0).Item("cMobilenumber").ToString)
+            chkSendSMS.Checked = Trim(dt(0).Item("cSendsms").ToString) = "Y"
+            ctxtEmailID.Text = Trim(dt(0).Item("cEmailaddress").ToString)
+            ctxtContactPerson.Text = Trim(dt(0).Item("cContactperson").ToString)
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Raises the toolbar item's event by the item's name.</summary>
+    Private Sub BarManager_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brMainMenu.ItemClick
+        Try
+            Select Case e.Item.Name
+                Case "Add" : RaiseEvent frmAdd()
+                Case "Edit" : RaiseEvent frmEdit()
+                Case "Save" : RaiseEvent frmSave()
+                Case "Refresh" : RaiseEvent frmRefresh()
+                Case "Delete" : RaiseEvent frmDelete()
+                Case "Browse" : RaiseEvent frmBrowse()
+                Case "Find" : RaiseEvent frmFind()
+                Case "Exit" : RaiseEvent frmExit()
+                Case "Excel" : RaiseEvent frmExcel()
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Clears the form for a new franchisee ("I"); Refresh, Exit and the navigator rest meanwhile.</summary>
+    Private Sub frmidbifranchiseemast_frmAdd() Handles Me.frmAdd
+        moLdcommFunc.LD_ClearControls(Me)
+        mCucat = "I"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        DNFillDisplay.Enabled = False
+        ctxtRegionName.Enabled = False
+        ctxtBranchName.Enabled = False
+        ctxtFranchiseeCode.Focus()
+    End Sub
+
+    ''' <summary>Opens the browse list of franchisees and shows the one picked.</summary>
+    Private Sub frmidbifranchiseemast_frmBrowse() Handles Me.frmBrowse
+        Dim loBrowse As New FrmCommonBrowse
+        Dim lcQuery As String = ""
+        lcQuery &= " Select tblidbifranchisee.cFranchiseecode as ""Franchisee Code"", tblidbifranchisee.cFranchiseename as ""Franchisee Name"", "
+        lcQuery &= " tblidbifranchisee.cRegioncode as ""Region Code"", tblidbifranchisee.cBranchcode as ""Branch Code"", tblidbifranchisee.cCity as ""City"", "
+        lcQuery &= " tblidbifranchisee.cState as ""State"", tblidbifranchisee.cPin as ""PinCode"" "
+        lcQuery &= " From tblidbifranchisee tblidbifranchisee Order by tblidbifranchisee.cFranchiseecode "
+        With loBrowse
+            .pcBrowFormCap = "Browse : NORBENO-Franchisee Master Details"
+            .pcColWidth = "100,200,100,100,150,150,100"
+            .pcBrowQuery = lcQuery
+            .pcBrowseInputString = "cFranchiseecode"
+            .ShowDialog(Me)
+            If .pcBrowRetString = String.Empty Then Exit Sub
+            DisplayRecords(.pcBrowRetString)
+            DNFillDisplay.Position = .pnNetPosition
+        End With
+    End Sub
+End Class

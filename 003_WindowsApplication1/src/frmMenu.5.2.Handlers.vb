@@ -66,13 +66,6 @@ Partial Public Class frmMenu
         Me.mnuCDSLBranch.Enabled = False
     End Sub
 
-    Private Sub mnuNorbenoFranchisee_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoFranchisee.ItemClick
-        MainformDisplay()
-        frmidbifranchiseemast.MdiParent = Me
-        frmidbifranchiseemast.Show()
-        Me.mnuNorbenoFranchisee.Enabled = False
-    End Sub
-
 
     Private Sub mnuBank_ItemClick(ByVal sender As System.Object,
                                   ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBank.ItemClick

@@ -406,6 +406,13 @@ Partial Public Class frmMenu
         Me.mnuNorbenoICMSDst.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoFranchisee_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoFranchisee.ItemClick
+        MainformDisplay()
+        frmidbifranchiseemast.MdiParent = Me
+        frmidbifranchiseemast.Show()
+        Me.mnuNorbenoFranchisee.Enabled = False
+    End Sub
+
     Private Sub mnuNorbenoAgent_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoAgent.ItemClick
         MainformDisplay()
         frmidbiagentmast.MdiParent = Me
