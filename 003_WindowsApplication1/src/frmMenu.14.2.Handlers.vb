@@ -132,11 +132,4 @@ Partial Public Class frmMenu
         mnuDalvezoSeriesBlock.Enabled = False
     End Sub
 
-    Private Sub mnuUtiuserprofile_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiuserprofile.ItemClick
-        MainformDisplay()
-        FrmOracleProfile.MdiParent = Me
-        FrmOracleProfile.Show()
-        mnuUtiuserprofile.Enabled = False
-    End Sub
-
 End Class

@@ -339,4 +339,11 @@ Partial Public Class frmMenu
 
 #End Region
 
+    Private Sub mnuUtiuserprofile_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiuserprofile.ItemClick
+        MainformDisplay()
+        FrmOracleProfile.MdiParent = Me
+        FrmOracleProfile.Show()
+        mnuUtiuserprofile.Enabled = False
+    End Sub
+
 End Class

@@ -175,6 +175,24 @@ Public Class UtiMastersTests
     End Sub
 
     ''' <summary>
+    ''' User Profile Setting opens from its menu item with the profile's inputs, the expected values offered in its combo
+    ''' boxes; closing it gives its menu item back.
+    ''' </summary>
+    <Fact>
+    Public Sub UserProfileSettingOpensAndClosingGivesItsItemBack()
+        Dim opened = Masters.Opened("mnuUtiuserprofile", "FrmOracleProfile")
+        Try
+            Assert.False(opened.Button.Enabled)
+            Dim lifetime = CType(opened.Screen.Controls.Find("cboeditPwdLifetime", True).Single(), DevExpress.XtraEditors.ComboBoxEdit)
+            Assert.Equal({"DEFAULT", "UNLIMITED"}, lifetime.Properties.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+            LoginTests.Answering(Sub() opened.Screen.Close())
+            Assert.True(opened.Button.Enabled)
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' F2 on the bank master's name opens the bulk master picker with the bank accounts not yet in the master; the
     ''' user ticks two and saves them, each with the next code, and closes the picker.
     ''' </summary>
