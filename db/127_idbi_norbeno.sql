@@ -387,3 +387,29 @@ BEGIN
           trim(iccontactperson), trim(iccitycode), trim(icagentcatg), trim(icpan), trim(icbankname),
           trim(icbankbranchname), trim(icbankaccountno), trim(icbankmicrcode), trim(icemployee)]);
 END $$;
+
+-- The source bank branch master: branches of the source banks (tblidbibank).
+CREATE TABLE zensatro.tblidbisourcebkbr (
+  csbkbrcode varchar(10) PRIMARY KEY,
+  csbkbrname varchar(50) NOT NULL,
+  cbankcode varchar(10), cregioncode varchar(10), ccitycode varchar(5),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  ccity varchar(50), cstate varchar(50), cpin varchar(10), ccountry varchar(50),
+  cphonenumber varchar(30), cfaxnumber varchar(30), ccontactperson varchar(50));
+
+CREATE PROCEDURE zensatro.sp_idbisourcebkbrmast(OUT oresult varchar, IN iuact varchar, IN icsbkbrcode varchar,
+  IN icsbkbrname varchar, IN icbankcode varchar, IN icregioncode varchar, IN iccitycode varchar, IN icaddress1 varchar,
+  IN icaddress2 varchar, IN icaddress3 varchar, IN iccity varchar, IN icstate varchar, IN icpin varchar,
+  IN iccountry varchar, IN icphonenumber varchar, IN icfaxnumber varchar, IN iccontactperson varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbisourcebkbr', 'csbkbrcode', iuact, trim(icsbkbrcode),
+    ARRAY['csbkbrname', 'cbankcode', 'cregioncode', 'ccitycode', 'caddress1', 'caddress2', 'caddress3', 'ccity', 'cstate',
+          'cpin', 'ccountry', 'cphonenumber', 'cfaxnumber', 'ccontactperson'],
+    ARRAY[trim(icsbkbrname), trim(icbankcode), trim(icregioncode), trim(iccitycode), trim(icaddress1), trim(icaddress2),
+          trim(icaddress3), trim(iccity), trim(icstate), trim(icpin), trim(iccountry), trim(icphonenumber),
+          trim(icfaxnumber), trim(iccontactperson)]);
+END $$;
+
+-- A source bank for the source bank branch master's look-up.
+INSERT INTO zensatro.tblidbibank (cbankcode, cbankname) VALUES ('SBK', 'SARASWAT');

@@ -751,3 +751,276 @@ Partial Public Class frmidbifranchiseemast
         End With
     End Sub
 End Class
+
+''' <summary>
+''' The NORBENO source bank branch master (mnuidbisourcebankbranch): its layout and fields are this screen's, but its
+''' code pieces are another program's (events nothing raises, another program's resources and data layer) and hold no
+''' SQL. Its jobs are written here as its sibling, the source branch master (frmidbisourcebrmast.6.vb), has them: a
+''' branch of a source bank (tblidbibank) with its region, city and address, kept in tblidbisourcebkbr through
+''' ZENSATRO.SP_IDBISOURCEBKBRMAST with the fields its other version's save names.
+''' </summary>
+Partial Public Class frmidbisourcebkbrmast
+    Private moLDToolBar As New LDToolBar
+    Private moDataTable As New DataTable
+    Private moLdcommFunc As New LDcommonFunctions
+    Private mCucat As String
+    Private IsExiting As Boolean
+
+    Public Sub New()
+        WaitForm.Instance("Loading...", Me) = True
+        InitializeComponent()
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private Sub frmidbisourcebkbrmast_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not IsExiting Then e.Cancel = True
+    End Sub
+
+    ''' <summary>Builds the toolbar, fills the navigator and the look-ups and shows the first branch, read-only.</summary>
+    Private Sub frmidbisourcebkbrmast_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        moLdcommFunc.LD_DisableCloseButton(Me.Handle)
+        For Each loLookUp In {leRegionCode, leCityCode, leBankCode, leCityMast, leStateMast}
+            loLookUp.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+        Next
+        Me.Top = 0
+        Me.Left = 0
+        Try
+            moLDToolBar.LD_ToolBar(Me, brMainMenu, Bar1, New ArrayList From {"&Add$0", "&Edit$1", "&Delete$2", "&Save$3", "Ex&cel$4", "Sear&ch$5", "&Browse$6", "E&xit$7"})
+            FillDNFillDisplay()
+            FillComboBox()
+            If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0)(0).ToString)
+            moLdcommFunc.LD_EnableChange(Me, False)
+            For Each loItem As Object In brMainMenu.Items
+                loItem.enabled = loItem.name <> "Save"
+            Next
+            WaitForm.Instance("Loading...") = False
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    Private Sub FillDNFillDisplay()
+        Try
+            Dim lcErr As String = ""
+            moDataTable = LD_DataTable(" Select tblidbisourcebkbr.cSbkbrcode as cSbkbrcode From tblidbisourcebkbr tblidbisourcebkbr Order by tblidbisourcebkbr.cSbkbrcode ", gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then
+                XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                Exit Sub
+            End If
+            If moDataTable.Rows.Count > 0 Then DNFillDisplay.DataSource = moDataTable.DefaultView
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Fills the look-ups under the column names of the layout's look-up columns.</summary>
+    Private Sub FillComboBox()
+        LD_FillLookUpCombo(leRegionCode, " Select tblidbiregion.cRegionCode as acareascode, tblidbiregion.cRegionname as acareasname from tblidbiregion tblidbiregion ", gcUserId, gcUserPass, gcDataString(0), Nothing)
+        LD_FillLookUpCombo(leCityCode, " Select tblidbicity.cCityCode as cityid, tblidbicity.cCityname as city from tblidbicity tblidbicity ", gcUserId, gcUserPass, gcDataString(0), Nothing)
+        LD_FillLookUpCombo(leBankCode, " Select tblidbibank.cBankcode as bnkcode, tblidbibank.cBankname as bnkname from tblidbibank tblidbibank ", gcUserId, gcUserPass, gcDataString(0), Nothing)
+        LD_FillLookUpCombo(leCityMast, " Select tblidbicity.cCityCode as cityid, tblidbicity.cCityname as city from tblidbicity tblidbicity ", gcUserId, gcUserPass, gcDataString(0), Nothing)
+        LD_FillLookUpCombo(leStateMast, " Select tblidbistate.cStatecode as altkey, tblidbistate.cStatename as state from tblidbistate tblidbistate ", gcUserId, gcUserPass, gcDataString(0), Nothing)
+    End Sub
+
+    ''' <summary>Loads one branch by code, with the names of its region, city and bank; no match leaves the form as it was.</summary>
+    Private Sub DisplayRecords(ByVal Lcstr As String)
+        Try
+            Dim lcErr As String = ""
+            Dim lcQuery As String = ""
+            If Lcstr = Nothing Then Exit Sub
+            lcQuery &= " Select b.cSbkbrcode as cSbkbrcode, b.cSbkbrname as cSbkbrname, b.cRegioncode as cRegioncode, r.cRegionname as cRegionname, "
+            lcQuery &= " b.cCitycode as cCitycode, c.cCityname as cCityname, b.cBankcode as cBankcode, k.cBankname as cBankname, b.cAddress1 as cAddress1, "
+            lcQuery &= " b.cAddress2 as cAddress2, b.cAddress3 as cAddress3, b.cCity as cCity, b.cState as cState, b.cPin as cPin, b.cCountry as cCountry, "
+            lcQuery &= " b.cPhonenumber as cPhonenumber, b.cFaxnumber as cFaxnumber, b.cContactperson as cContactperson "
+            lcQuery &= " From tblidbisourcebkbr b, tblidbiregion r, tblidbicity c, tblidbibank k "
+            lcQuery &= " Where b.cRegioncode = r.cRegioncode(+) and b.cCitycode = c.cCitycode(+) and b.cBankcode = k.cBankcode(+) "
+            ' The program's data call takes no bind values (HO and Branch alike): the code's quotes are doubled.
+            lcQuery &= " and b.cSbkbrcode = '" & Lcstr.Trim.Replace("'", "''") & "' "
+            Dim dt As DataTable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErr)
+            If lcErr.Trim.Substring(0, 2) <> "99" Then XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            If dt.Rows.Count = 0 Then Exit Sub
+            ctxtSbkbrCode.Text = Trim(dt(0).Item("cSbkbrcode").ToString)
+            ctxtSbkbrname.Text = Trim(dt(0).Item("cSbkbrname").ToString)
+            leRegionCode.Text = Trim(dt(0).Item("cRegioncode").ToString)
+            ctxtRegionName.Text = Trim(dt(0).Item("cRegionname").ToString)
+            leCityCode.Text = Trim(dt(0).Item("cCitycode").ToString)
+            ctxtCityName.Text = Trim(dt(0).Item("cCityname").ToString)
+            leBankCode.Text = Trim(dt(0).Item("cBankcode").ToString)
+            ctxtBankName.Text = Trim(dt(0).Item("cBankname").ToString)
+            ctxtAddress1.Text = Trim(dt(0).Item("cAddress1").ToString)
+            ctxtAddress2.Text = Trim(dt(0).Item("cAddress2").ToString)
+            ctxtAddress3.Text = Trim(dt(0).Item("cAddress3").ToString)
+            leCityMast.Text = Trim(dt(0).Item("cCity").ToString)
+            leStateMast.Text = Trim(dt(0).Item("cState").ToString)
+            ctxtPincode.Text = Trim(dt(0).Item("cPin").ToString)
+            ctxtCountry.Text = Trim(dt(0).Item("cCountry").ToString)
+            ctxtPhonenumber.Text = Trim(dt(0).Item("cPhonenumber").ToString)
+            ctxtFaxNumber.Text = Trim(dt(0).Item("cFaxnumber").ToString)
+            ctxtContactPerson.Text = Trim(dt(0).Item("cContactperson").ToString)
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Runs the toolbar item's job by the item's name.</summary>
+    Private Sub BarManager_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brMainMenu.ItemClick
+        Try
+            Select Case e.Item.Name
+                Case "Add" : OnAdd()
+                Case "Edit" : OnEdit()
+                Case "Save" : OnSave()
+                Case "Delete" : OnDelete()
+                Case "Browse" : OnBrowse()
+                Case "Exit" : OnExit()
+                Case "Excel" : FrmSpreadSheet.ShowDocument(LD_DataTable(" Select * from tblidbisourcebkbr ", gcUserId, gcUserPass, gcDataString(0), ""), Me, True, Nothing, Nothing, False, True, False)
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    Private Sub OnAdd()
+        moLdcommFunc.LD_ClearControls(Me)
+        mCucat = "I"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        DNFillDisplay.Enabled = False
+        ctxtSbkbrCode.Focus()
+    End Sub
+
+    Private Sub OnEdit()
+        If moDataTable.Rows.Count = 0 Then
+            XtraMessageBox.Show("No Source Bank Branch Master Details Exist", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        mCucat = "U"
+        moLdcommFunc.LD_EnableChange(Me, True)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Edit")
+        For Each loItem As Object In brMainMenu.Items
+            If loItem.name = "Refresh" Or loItem.name = "Exit" Then loItem.enabled = False
+        Next
+        ctxtSbkbrCode.Enabled = False
+        DNFillDisplay.Enabled = False
+        ctxtSbkbrname.Focus()
+    End Sub
+
+    ''' <summary>Sends the branch with the mode ("I" add, "U" change, "D" delete) to its procedure; "99" is success.</summary>
+    Private Function SaveBranch() As String
+        Dim laValues As New ArrayList From {"oresult¥O¥C¥", "iuact¥I¥C¥" & mCucat, "icsbkbrcode¥I¥C¥" & ctxtSbkbrCode.Text.Trim,
+            "icsbkbrname¥I¥C¥" & ctxtSbkbrname.Text.Trim, "icbankcode¥I¥C¥" & leBankCode.Text.Trim, "icregioncode¥I¥C¥" & leRegionCode.Text.Trim,
+            "iccitycode¥I¥C¥" & leCityCode.Text.Trim, "icaddress1¥I¥C¥" & ctxtAddress1.Text.Trim, "icaddress2¥I¥C¥" & ctxtAddress2.Text.Trim,
+            "icaddress3¥I¥C¥" & ctxtAddress3.Text.Trim, "iccity¥I¥C¥" & leCityMast.Text.Trim, "icstate¥I¥C¥" & leStateMast.Text.Trim,
+            "icpin¥I¥C¥" & ctxtPincode.Text.Trim, "iccountry¥I¥C¥" & ctxtCountry.Text.Trim, "icphonenumber¥I¥C¥" & ctxtPhonenumber.Text.Trim,
+            "icfaxnumber¥I¥C¥" & ctxtFaxNumber.Text.Trim, "iccontactperson¥I¥C¥" & ctxtContactPerson.Text.Trim}
+        Dim lcReturn As String = LD_ExecProcedure("ZENSATRO.SP_IDBISOURCEBKBRMAST", laValues, gcUserId, gcUserPass, gcDataString(0), 1)
+        If lcReturn.Substring(0, 2) <> "99" Then XtraMessageBox.Show(Split(lcReturn, "~")(0).Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+        Return lcReturn
+    End Function
+
+    ''' <summary>Yes checks the code and name and saves; No goes back to the entry; Cancel drops it and shows the first branch.</summary>
+    Private Sub OnSave()
+        Dim lnAnswer As DialogResult = XtraMessageBox.Show("Do You Want To Save", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNoCancel)
+        If lnAnswer = DialogResult.Yes Then
+            If ctxtSbkbrCode.Text.Trim = "" Or Code_NoJunk(ctxtSbkbrCode.Text) Then
+                XtraMessageBox.Show("Master Code Cannot be Blank or Contain Junk Characters", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ctxtSbkbrCode.Focus()
+                Exit Sub
+            End If
+            If ctxtSbkbrname.Text.Trim = "" OrElse IsNumeric(ctxtSbkbrname.Text.Trim.Substring(0, 1)) OrElse Code_NoJunk(ctxtSbkbrname.Text) Then
+                XtraMessageBox.Show("Master Name Cannot be Blank, Start with Number or Contain Junk Characters", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ctxtSbkbrname.Focus()
+                Exit Sub
+            End If
+            Dim lcReturn As String = SaveBranch()
+            If lcReturn.Substring(0, 2) <> "99" Then Exit Sub
+            XtraMessageBox.Show(lcReturn.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            FillDNFillDisplay()
+            DisplayRecords(ctxtSbkbrCode.Text)
+            moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
+            moLdcommFunc.LD_EnableChange(Me, False)
+            DNFillDisplay.Enabled = True
+        ElseIf lnAnswer = DialogResult.No Then
+            moLdcommFunc.LD_EnableChange(Me, True)
+            ctxtSbkbrCode.Enabled = mCucat = "I"
+        Else
+            mCucat = "X"
+            moLdcommFunc.LD_ClearControls(Me)
+            moLdcommFunc.LD_EnableChange(Me, False)
+            For Each loItem As Object In brMainMenu.Items
+                loItem.enabled = loItem.name <> "Save"
+            Next
+            FillDNFillDisplay()
+            If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0)(0).ToString)
+            DNFillDisplay.Enabled = True
+        End If
+    End Sub
+
+    Private Sub OnDelete()
+        If moDataTable.Rows.Count = 0 Then
+            XtraMessageBox.Show("No Source Bank Branch Master Details Exist", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        If XtraMessageBox.Show("Do You Want To Delete", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+        mCucat = "D"
+        If SaveBranch().Substring(0, 2) <> "99" Then Exit Sub
+        FillDNFillDisplay()
+        XtraMessageBox.Show("Source Bank Branch Master Details Deleted Successfully", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+        moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
+        moLdcommFunc.LD_ClearControls(Me)
+        moLdcommFunc.LD_EnableChange(Me, False)
+        If moDataTable.Rows.Count > 0 Then
+            DisplayRecords(moDataTable.Rows(0)(0).ToString)
+            DNFillDisplay.Enabled = True
+        End If
+    End Sub
+
+    Private Sub OnBrowse()
+        Dim loBrowse As New FrmCommonBrowse
+        Dim lcQuery As String = ""
+        lcQuery &= " Select b.cSbkbrcode as ""Branch Code"", b.cSbkbrname as ""Branch Name"", b.cBankcode as ""Bank Code"", b.cRegioncode as ""Region Code"", "
+        lcQuery &= " b.cCitycode as ""City Code"", b.cCity as ""City"", b.cState as ""State"", b.cPin as ""PinCode"" "
+        lcQuery &= " From tblidbisourcebkbr b Order by b.cSbkbrcode "
+        With loBrowse
+            .pcBrowFormCap = "Browse : NORBENO-Source Bank Branch Master Details"
+            .pcColWidth = "100,200,100,100,100,150,150,100"
+            .pcBrowQuery = lcQuery
+            .pcBrowseInputString = "cSbkbrcode"
+            .ShowDialog(Me)
+            If .pcBrowRetString = String.Empty Then Exit Sub
+            DisplayRecords(.pcBrowRetString)
+            DNFillDisplay.Position = .pnNetPosition
+        End With
+    End Sub
+
+    Private Sub OnExit()
+        If XtraMessageBox.Show("Do You Want To Exit", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+        IsExiting = True
+        With frmMenu
+            .mnucompparameter.Enabled = True
+            .mnCompany.Enabled = True
+            .mnumandatory.Enabled = True
+            .mnuResetDisplay.Enabled = True
+            .mnuidbisourcebankbranch.Enabled = True
+        End With
+        Me.Close()
+    End Sub
+
+    Private Sub DNFillDisplay_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.NavigatorButtonClickEventArgs) Handles DNFillDisplay.ButtonClick
+        Dim lnPos As Integer = DNFillDisplay.Position
+        Select Case e.Button.ButtonType.ToString
+            Case "First" : lnPos = 0
+            Case "Last" : lnPos = moDataTable.Rows.Count - 1
+            Case "Next" : lnPos += 1
+            Case "Prev" : lnPos -= 1
+        End Select
+        If lnPos >= 0 And lnPos <= moDataTable.Rows.Count - 1 Then DisplayRecords(moDataTable.Rows(lnPos)(0).ToString)
+    End Sub
+End Class

@@ -25,13 +25,6 @@ Partial Public Class frmMenu
         Me.mnuNorbenoRegion.Enabled = False
     End Sub
 
-    Private Sub mnuidbisourcebankbranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebankbranch.ItemClick
-        MainformDisplay()
-        frmidbisourcebkbrmast.MdiParent = Me
-        frmidbisourcebkbrmast.Show()
-        Me.mnuidbisourcebankbranch.Enabled = False
-    End Sub
-
     Private Sub mnuNSDLFamily_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlfamily.ItemClick
         MainformDisplay()
         ' NSDL and CDSL use the same form class and differ only in the DpDetail they are given.

@@ -406,6 +406,13 @@ Partial Public Class frmMenu
         Me.mnuNorbenoICMSDst.Enabled = False
     End Sub
 
+    Private Sub mnuidbisourcebankbranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebankbranch.ItemClick
+        MainformDisplay()
+        frmidbisourcebkbrmast.MdiParent = Me
+        frmidbisourcebkbrmast.Show()
+        Me.mnuidbisourcebankbranch.Enabled = False
+    End Sub
+
     Private Sub mnuNorbenoFranchisee_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoFranchisee.ItemClick
         MainformDisplay()
         frmidbifranchiseemast.MdiParent = Me

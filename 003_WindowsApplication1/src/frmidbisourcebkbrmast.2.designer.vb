@@ -1,6 +1,13 @@
 Partial Class frmidbisourcebkbrmast
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents leBankCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ctxtContactPerson As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
+    Friend WithEvents leStateMast As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leCityMast As DevExpress.XtraEditors.LookUpEdit
+
         '---System_GroupControl---
         Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
 
