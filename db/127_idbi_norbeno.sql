@@ -413,3 +413,10 @@ END $$;
 
 -- A source bank for the source bank branch master's look-up.
 INSERT INTO zensatro.tblidbibank (cbankcode, cbankname) VALUES ('SBK', 'SARASWAT');
+
+CREATE PROCEDURE zensatro.sp_idbiregionmast(OUT oresult varchar, IN iuact varchar, IN icregioncode varchar, IN icregionname varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_idbi_master('tblidbiregion', 'cregioncode', iuact, trim(icregioncode),
+    ARRAY['cregionname'], ARRAY[trim(icregionname)]);
+END $$;

@@ -1024,3 +1024,147 @@ Partial Public Class frmidbisourcebkbrmast
         If lnPos >= 0 And lnPos <= moDataTable.Rows.Count - 1 Then DisplayRecords(moDataTable.Rows(lnPos)(0).ToString)
     End Sub
 End Class
+
+''' <summary>
+''' The NORBENO region master (mnuNorbenoRegion): its layout (a code, a name and the grid of regions) is this screen's,
+''' but its code is another program's, whose SQL and captions are constants and globals no file declares. Its jobs are
+''' written here as the NORBENO state master has them: the regions of tblidbiregion, saved through
+''' ZENSATRO.SP_IDBIREGIONMAST; picking a row of the grid shows that region.
+''' </summary>
+Partial Public Class frmNORBENORegionMast
+    Private moLDToolBar As New LDToolBar
+    Private moLdcommFunc As New LDcommonFunctions
+    Private mCucat As String = ""
+    Private IsExiting As Boolean
+
+    Public Sub New()
+        WaitForm.Instance("Loading...", Me) = True
+        InitializeComponent()
+    End Sub
+
+    Private Sub frmNORBENORegionMast_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not IsExiting Then e.Cancel = True
+    End Sub
+
+    Private Sub frmNORBENORegionMast_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        moLdcommFunc.LD_DisableCloseButton(Me.Handle)
+        Me.Top = 0
+        Me.Left = 0
+        Try
+            moLDToolBar.LD_ToolBar(Me, barmgridbiregion, Bar1, New ArrayList From {"&Add$0", "&Edit$1", "&Delete$2", "&Save$3", "E&xit$7"})
+            cTxtRegionCode.Properties.MaxLength = 10
+            cTxtRegionName.Properties.MaxLength = 50
+            FillRegions()
+            moLdcommFunc.LD_EnableChange(Me, False)
+            For Each loItem As Object In barmgridbiregion.Items
+                loItem.enabled = loItem.name <> "Save"
+            Next
+            WaitForm.Instance("Loading...") = False
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Lists the regions in the grid, by code.</summary>
+    Private Sub FillRegions()
+        Dim lcErr As String = ""
+        grConMaindata.DataSource = LD_DataTable(" Select tblidbiregion.cRegioncode as RegionCode, tblidbiregion.cRegionname as RegionName From tblidbiregion tblidbiregion Order by tblidbiregion.cRegioncode ", gcUserId, gcUserPass, gcDataString(0), lcErr).DefaultView
+        If lcErr.Trim.Substring(0, 2) <> "99" Then XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+    End Sub
+
+    ''' <summary>Outside an entry, the region of the row the user moves to is shown.</summary>
+    Private Sub grVwmaindata_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwmaindata.FocusedRowChanged
+        If mCucat = "I" Or mCucat = "U" Or e.FocusedRowHandle < 0 Then Exit Sub
+        cTxtRegionCode.Text = CStr(grVwmaindata.GetRowCellValue(e.FocusedRowHandle, "regioncode"))
+        cTxtRegionName.Text = CStr(grVwmaindata.GetRowCellValue(e.FocusedRowHandle, "regionname"))
+    End Sub
+
+    Private Sub barmgridbiregion_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles barmgridbiregion.ItemClick
+        Try
+            Select Case e.Item.Name
+                Case "Add"
+                    moLdcommFunc.LD_ClearControls(Me)
+                    mCucat = "I"
+                    moLdcommFunc.LD_EnableChange(Me, True)
+                    moLDToolBar.LD_EnableDisableToolBar(barmgridbiregion, "New")
+                    cTxtRegionCode.Focus()
+                Case "Edit"
+                    If cTxtRegionCode.Text.Trim = "" Then
+                        XtraMessageBox.Show("No Master Details Exist", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                        Exit Sub
+                    End If
+                    mCucat = "U"
+                    moLdcommFunc.LD_EnableChange(Me, True)
+                    moLDToolBar.LD_EnableDisableToolBar(barmgridbiregion, "Edit")
+                    cTxtRegionCode.Enabled = False
+                    cTxtRegionName.Focus()
+                Case "Save" : OnSave()
+                Case "Delete"
+                    If cTxtRegionCode.Text.Trim = "" Then
+                        XtraMessageBox.Show("No Master Details Exist", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                        Exit Sub
+                    End If
+                    If XtraMessageBox.Show("Do You Want To Delete", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+                    mCucat = "D"
+                    If SaveRegion() Then XtraMessageBox.Show("Master Details Deleted Successfully", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                Case "Exit"
+                    If XtraMessageBox.Show("Do You Want To Exit", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+                    IsExiting = True
+                    With frmMenu
+                        .mnucompparameter.Enabled = True
+                        .mnCompany.Enabled = True
+                        .mnumandatory.Enabled = True
+                        .mnuResetDisplay.Enabled = True
+                        .mnuNorbenoRegion.Enabled = True
+                    End With
+                    Me.Close()
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Yes checks the code and name and saves; No goes back to the entry; Cancel drops it.</summary>
+    Private Sub OnSave()
+        Dim lnAnswer As DialogResult = XtraMessageBox.Show("Do You Want To Save", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNoCancel)
+        If lnAnswer = DialogResult.Yes Then
+            If cTxtRegionCode.Text.Trim = "" Or Code_NoJunk(cTxtRegionCode.Text) Then
+                XtraMessageBox.Show("Master Code Cannot be Blank or Contain Junk Characters", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                cTxtRegionCode.Focus()
+                Exit Sub
+            End If
+            If cTxtRegionName.Text.Trim = "" OrElse IsNumeric(cTxtRegionName.Text.Trim.Substring(0, 1)) OrElse Code_NoJunk(cTxtRegionName.Text) Then
+                XtraMessageBox.Show("Master Name Cannot be Blank, Start with Number or Contain Junk Characters", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                cTxtRegionName.Focus()
+                Exit Sub
+            End If
+            SaveRegion(True)
+        ElseIf lnAnswer = DialogResult.Cancel Then
+            mCucat = ""
+            moLdcommFunc.LD_ClearControls(Me)
+            moLdcommFunc.LD_EnableChange(Me, False)
+            For Each loItem As Object In barmgridbiregion.Items
+                loItem.enabled = loItem.name <> "Save"
+            Next
+        End If
+    End Sub
+
+    ''' <summary>Sends the region with the mode ("I" add, "U" change, "D" delete) to its procedure and lists the regions again.</summary>
+    Private Function SaveRegion(Optional ByVal pbTellDone As Boolean = False) As Boolean
+        Dim laValues As New ArrayList From {"oresult¥O¥C¥", "iuact¥I¥C¥" & mCucat, "icregioncode¥I¥C¥" & cTxtRegionCode.Text.Trim, "icregionname¥I¥C¥" & cTxtRegionName.Text.Trim}
+        Dim lcReturn As String = LD_ExecProcedure("ZENSATRO.SP_IDBIREGIONMAST", laValues, gcUserId, gcUserPass, gcDataString(0), 1)
+        If lcReturn.Substring(0, 2) <> "99" Then
+            XtraMessageBox.Show(Split(lcReturn, "~")(0).Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            Return False
+        End If
+        If pbTellDone Then XtraMessageBox.Show(lcReturn.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+        If mCucat = "D" Then moLdcommFunc.LD_ClearControls(Me)
+        mCucat = ""
+        moLdcommFunc.LD_EnableChange(Me, False)
+        For Each loItem As Object In barmgridbiregion.Items
+            loItem.enabled = loItem.name <> "Save"
+        Next
+        FillRegions()
+        Return True
+    End Function
+End Class

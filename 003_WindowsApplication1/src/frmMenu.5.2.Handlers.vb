@@ -18,13 +18,6 @@ Partial Public Class frmMenu
     ''' this window, then disable the menu item. Disabling the item stops further clicks from
     ''' showing the form again.
     ''' </summary>
-    Private Sub mnuNorbenoRegion_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoRegion.ItemClick
-        MainformDisplay()
-        frmNORBENORegionMast.MdiParent = Me
-        frmNORBENORegionMast.Show()
-        Me.mnuNorbenoRegion.Enabled = False
-    End Sub
-
     Private Sub mnuNSDLFamily_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlfamily.ItemClick
         MainformDisplay()
         ' NSDL and CDSL use the same form class and differ only in the DpDetail they are given.

@@ -406,6 +406,13 @@ Partial Public Class frmMenu
         Me.mnuNorbenoICMSDst.Enabled = False
     End Sub
 
+    Private Sub mnuNorbenoRegion_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNorbenoRegion.ItemClick
+        MainformDisplay()
+        frmNORBENORegionMast.MdiParent = Me
+        frmNORBENORegionMast.Show()
+        Me.mnuNorbenoRegion.Enabled = False
+    End Sub
+
     Private Sub mnuidbisourcebankbranch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbisourcebankbranch.ItemClick
         MainformDisplay()
         frmidbisourcebkbrmast.MdiParent = Me

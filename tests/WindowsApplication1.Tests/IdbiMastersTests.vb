@@ -77,6 +77,40 @@ Public Class IdbiMastersTests
     End Sub
 
     ''' <summary>
+    ''' The region master through its toolbar: add two regions and save each, pick the first in the grid of regions,
+    ''' rename it and save, pick the second and delete it, exit.
+    ''' </summary>
+    <Fact>
+    Public Sub RegionMasterAddsChangesAndDeletesThroughItsToolbarAndGrid()
+        Dim opened = OtherMastersTests.Opened("mnuNorbenoRegion", "frmNORBENORegionMast")
+        Dim screen = opened.Screen
+        Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, "grVwmaindata")
+        Dim pick = Sub(code As String) grid.FocusedRowHandle = Enumerable.Range(0, grid.RowCount).First(Function(r) CStr(grid.GetRowCellValue(r, "regioncode")) = code)
+        Try
+            For Each row In {("ER", "EASTERN"), ("CR", "CENTRAL")}
+                OtherMastersTests.Click(screen, "Add")
+                OtherMastersTests.Type(screen, "cTxtRegionCode", row.Item1)
+                OtherMastersTests.Type(screen, "cTxtRegionName", row.Item2)
+                Assert.Contains("Record Saved Successfully", OtherMastersTests.Click(screen, "Save"))
+            Next
+            pick("ER")
+            Assert.Equal("EASTERN", CStr(OtherMastersTests.Member(screen, "cTxtRegionName").Text))
+            OtherMastersTests.Click(screen, "Edit")
+            OtherMastersTests.Type(screen, "cTxtRegionName", "EAST")
+            Assert.Contains("Record Updated Successfully", OtherMastersTests.Click(screen, "Save"))
+            Assert.Equal("EAST", CStr(Rows("select cregionname from tblidbiregion where cregioncode = 'ER'").Rows(0)(0)))
+
+            pick("CR")
+            OtherMastersTests.Click(screen, "Delete")
+            Assert.Equal(0, Rows("select 1 from tblidbiregion where cregioncode = 'CR'").Rows.Count)
+            OtherMastersTests.Click(screen, "Exit")
+            Assert.True(screen.IsDisposed AndAlso opened.Button.Enabled)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The bank master's code checks as the user leaves the code box on a new record: an empty code, then a code
     ''' that is there already, each shows the screen's own message.
     ''' </summary>
