@@ -16,15 +16,6 @@ Imports DevExpress.Utils
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuUtiuserlevel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiuserlevel.ItemClick
-        MainformDisplay()
-        ' The form's default instance is shown. The menu item is disabled so the same instance is
-        ' not opened again from here.
-        frmUtiUserMenuRole.MdiParent = Me
-        frmUtiUserMenuRole.Show()
-        mnuUtiuserlevel.Enabled = False
-    End Sub
-
     Private Sub mnuUtiUserGroupMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiUserGroupMast.ItemClick
         MainformDisplay()
         frmutigroupmaster.MdiParent = Me

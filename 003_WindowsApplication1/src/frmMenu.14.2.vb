@@ -346,4 +346,13 @@ Partial Public Class frmMenu
         mnuUtiuserprofile.Enabled = False
     End Sub
 
+    Private Sub mnuUtiuserlevel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiuserlevel.ItemClick
+        MainformDisplay()
+        ' The form's default instance is shown. The menu item is disabled so the same instance is
+        ' not opened again from here.
+        frmUtiUserMenuRole.MdiParent = Me
+        frmUtiUserMenuRole.Show()
+        mnuUtiuserlevel.Enabled = False
+    End Sub
+
 End Class

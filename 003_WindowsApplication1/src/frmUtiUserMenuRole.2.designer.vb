@@ -1,6 +1,7 @@
 Partial Class frmUtiUserMenuRole
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private components As System.ComponentModel.IContainer
     Friend WithEvents ccboLoginStatus As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
     Friend WithEvents BarMainMenu As DevExpress.XtraBars.Bar
@@ -37,7 +38,7 @@ Partial Class frmUtiUserMenuRole
     Friend WithEvents StyleController As DevExpress.XtraEditors.StyleController
     Friend WithEvents imgCreateUser As DevExpress.Utils.ImageCollection
 
-    Friend WithEvents CcmdxValidationProvider1 As TORVEDOR.CCMDXValidationProvider
+    Friend WithEvents CcmdxValidationProvider1 As CCMDXValidationProvider
     Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
     Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents ctxtDepartment As DevExpress.XtraEditors.TextEdit

@@ -36,15 +36,15 @@ Partial Public Class frmUtiUserMenuRole
     ''' <summary>
     ''' Each event has its own delegate type, so a handler's signature must match that type.
     ''' </summary>
-    Public Event frmAdd As frmAddEventHandler
-    Public Event frmEdit As frmEditEventHandler
-    Public Event frmDelete As frmDeleteEventHandler
-    Public Event frmRefresh As frmRefreshEventHandler
-    Public Event frmSave As frmSaveEventHandler
-    Public Event frmBrowse As frmBrowseEventHandler
-    Public Event frmFind As frmFindEventHandler
-    Public Event frmExit As frmExitEventHandler
-    Public Event frmExcel As frmExcelEventHandler
+    Private Event frmAdd As frmAddEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmFind As frmFindEventHandler
+    Private Event frmExit As frmExitEventHandler
+    Private Event frmExcel As frmExcelEventHandler
     Private Repchkedit As New RepositoryItemCheckEdit
     Private IsExiting As Boolean
     Private mcuserid As String = ""

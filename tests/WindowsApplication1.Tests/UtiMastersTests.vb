@@ -159,10 +159,11 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
-    ''' <summary>NACH registration (through its role check) and the agent master open from their menu items and close on Exit.</summary>
+    ''' <summary>NACH registration (through its role check), the agent master and User Level Setting open from their menu items and close on Exit.</summary>
     <Theory>
     <InlineData("MnuNACHRegEntry", "frmNachRegistrationEntry")>
     <InlineData("mnuagent", "FrmAgentMaster")>
+    <InlineData("mnuUtiuserlevel", "frmUtiUserMenuRole")>
     Public Sub ScreenOpensFromItsMenuItemAndExits(item As String, screenName As String)
         Dim opened = Masters.Opened(item, screenName)
         Try
