@@ -191,3 +191,38 @@ CREATE TABLE zensatro.tblnachregentry (
   cutilitycode varchar(30), csponserbankcode varchar(20), namount numeric, dstartdate date, denddate date, cfrequency varchar(30),
   cdebittype varchar(30), crefno1 varchar(30), crefno2 varchar(30), cuntilcancel varchar(1), cnoofinstallment varchar(5),
   cifsccode varchar(20), cstatus varchar(20), cstatusremark varchar(100), dactivationdate date);
+
+-- User Level Setting (frmUtiUserMenuRole): add (I), change (U) or delete (D) a UTI user: its tblutiuser row, which
+-- waits for User Level Approval (capproved 'N'), and its login, locked (NOLOGIN) as the screen says.
+CREATE PROCEDURE zensatro.sp_uticreateuser(OUT oresult varchar, icuact varchar, icuserid varchar, icpassword varchar,
+    icusername varchar, icdepartment varchar, icuserlevel varchar, icgroupid varchar, icuserlock varchar,
+    icuserbranch varchar, icuserbankid varchar, icuseremailid varchar, icloginstatus varchar, icuseridstatus varchar,
+    icpwdexpire varchar, idinactivefrom varchar, idinactiveto varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcuser varchar := upper(trim(icuserid));
+BEGIN
+  IF coalesce(lcuser, '') = '' THEN oresult := '98User id cannot be empty'; RETURN; END IF;
+  IF upper(icuact) = 'D' THEN
+    DELETE FROM zensatro.tblutiuser WHERE upper(cuserid) = lcuser;
+    EXECUTE format('DROP ROLE IF EXISTS %I', lower(lcuser));
+    oresult := '99User ' || lcuser || ' Deleted Successfully'; RETURN;
+  END IF;
+  IF upper(icuact) = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.tblutiuser WHERE upper(cuserid) = lcuser) THEN
+      oresult := '98User ' || lcuser || ' already exists'; RETURN;
+    END IF;
+    IF NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = lower(lcuser)) THEN
+      EXECUTE format('CREATE ROLE %I LOGIN PASSWORD %L', lower(lcuser), lower(icpassword));
+    END IF;
+    INSERT INTO zensatro.tblutiuser (cuserid, capproved, ccreatedby, dcreateddate) VALUES (lcuser, 'N', session_user, current_date);
+  ELSIF coalesce(trim(icpassword), '') <> '' THEN
+    EXECUTE format('ALTER ROLE %I PASSWORD %L', lower(lcuser), lower(icpassword));
+  END IF;
+  EXECUTE format('ALTER ROLE %I %s', lower(lcuser), CASE WHEN icuserlock = 'Y' THEN 'NOLOGIN' ELSE 'LOGIN' END);
+  UPDATE zensatro.tblutiuser SET cusername = icusername, cdepartment = icdepartment, cgroupid = icgroupid,
+      cuserlock = icuserlock, cuserbranch = icuserbranch, cuserbankid = icuserbankid, cuseremailid = icuseremailid,
+      cloginstatus = icloginstatus, cuseridstatus = icuseridstatus, cpswdexpired = icpwdexpire
+  WHERE upper(cuserid) = lcuser;
+  oresult := '99User ' || lcuser || ' Saved Successfully';
+END $$;

@@ -176,6 +176,32 @@ Public Class UtiMastersTests
     End Sub
 
     ''' <summary>
+    ''' User Level Setting adds a user: Add, the user's id, name, password (twice) and approved group, Save; the user
+    ''' waits for approval in tblutiuser and has a login.
+    ''' </summary>
+    <Fact>
+    Public Sub UserLevelSettingAddsAUserForApproval()
+        Dim opened = Masters.Opened("mnuUtiuserlevel", "frmUtiUserMenuRole")
+        Dim screen = opened.Screen
+        Try
+            Assert.Equal("CCMADMIN", CStr(Masters.Member(screen, "ctxtUserID").Text))
+            Masters.Click(screen, "Add")
+            Masters.Type(screen, "ctxtUserID", "UTIUSR27")
+            Masters.Type(screen, "ctxtUserName", "Meera")
+            Masters.Type(screen, "ctxtPassword", "Pass1234")
+            Masters.Type(screen, "ctxtReEnterPassword", "Pass1234")
+            CType(Masters.Member(screen, "leGroup"), DevExpress.XtraEditors.BaseEdit).EditValue = "ADMIN"
+            Dim saved = Masters.Click(screen, "Save")
+            Assert.True(saved.Any(Function(m) m.Contains("Saved Successfully")), String.Join("|", saved))
+            Dim user = Masters.Rows("select cusername, capproved, cgroupid from tblutiuser where cuserid = 'UTIUSR27'").Rows(0)
+            Assert.Equal({"Meera", "N", "ADMIN"}, user.ItemArray.Select(Function(v) CStr(v)))
+            Assert.Equal(1, Masters.Rows("select 1 from pg_roles where rolname = 'utiusr27'").Rows.Count)
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' User Profile Setting opens from its menu item with the profile's inputs, the expected values offered in its combo
     ''' boxes; closing it gives its menu item back.
     ''' </summary>
