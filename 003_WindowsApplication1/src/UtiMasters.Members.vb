@@ -95,3 +95,107 @@ Partial Public Class frmUtiUserMenuRole
         leGroup.Properties.ValueMember = "groupkey"
     End Sub
 End Class
+
+''' <summary>The user group master's field piece declares six notifications; nothing raises them.</summary>
+Public Delegate Sub GroupMasterEventHandler1()
+Public Delegate Sub GroupMasterEventHandler2()
+Public Delegate Sub GroupMasterEventHandler3()
+Public Delegate Sub GroupMasterEventHandler4()
+Public Delegate Sub GroupMasterEventHandler5()
+Public Delegate Sub GroupMasterEventHandler6()
+
+''' <summary>
+''' User Group Master (frmutigroupmaster): its layout and fields are this screen's, but its code pieces are another
+''' program's (events and toolbars of several programs, TORVEDOR's hidden strings) and name neither its tables' columns
+''' beyond the group (tblutigroup) nor what its save sends. Written here: it shows the group the user browses to (or the
+''' one User Group Approval opens it for) and closes; saving a group's roles and menu rights is not written.
+''' </summary>
+Partial Public Class frmutigroupmaster
+    Private components As System.ComponentModel.IContainer
+    Private moLDToolBar As New LDToolBar
+    Private moLdcommFunc As New LDcommonFunctions
+    Private IsExiting As Boolean
+    ''' <summary>Set by User Group Approval before it shows the screen: the group to show, and no menu item to give back.</summary>
+    Public pccalledbyverify As Boolean
+    Public pcgroupid As String = ""
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private Sub frmutigroupmaster_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not IsExiting Then e.Cancel = True
+    End Sub
+
+    Private Sub frmutigroupmaster_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        moLdcommFunc.LD_DisableCloseButton(Me.Handle)
+        Me.Top = 0
+        Me.Left = 0
+        Try
+            moLDToolBar.LD_ToolBar(Me, brMainMenu, BarMainMenu, New ArrayList From {"&Browse$6", "E&xit$7"})
+            Dim lcErr As String = ""
+            Dim dt As DataTable = LD_DataTable(" Select cgroupid from tblutigroup order by cgroupid ", gcUserId, gcUserPass, gcDataString(0), lcErr)
+            DisplayRecords(If(pccalledbyverify, pcgroupid, If(dt.Rows.Count > 0, dt.Rows(0)(0).ToString, "")))
+            moLdcommFunc.LD_EnableChange(Me, False)
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
+    ''' <summary>Shows one group of tblutigroup.</summary>
+    Private Sub DisplayRecords(ByVal Lcstr As String)
+        If Lcstr = Nothing Then Exit Sub
+        ' The program's data call takes no bind values (HO and Branch alike): the code's quotes are doubled.
+        Dim dt As DataTable = GetDataTable(" Select cgroupid, cgroupname from tblutigroup where cgroupid = '" & Lcstr.Trim.Replace("'", "''") & "' ")
+        If dt.Rows.Count = 0 Then Exit Sub
+        ctxtGroupID.Text = Trim(dt(0).Item("cgroupid").ToString)
+        ctxtGroupName.Text = Trim(dt(0).Item("cgroupname").ToString)
+    End Sub
+
+    Private Sub BarManager_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brMainMenu.ItemClick
+        Try
+            Select Case e.Item.Name
+                Case "Browse"
+                    Dim loBrowse As New FrmCommonBrowse
+                    With loBrowse
+                        .pcBrowFormCap = "Browse : UTI User Group Details"
+                        .pcColWidth = "100,250,80"
+                        .pcBrowQuery = " Select cgroupid as ""Group ID"", cgroupname as ""Group Name"", capproved as ""Approved"" from tblutigroup order by cgroupid "
+                        .pcBrowseInputString = "cgroupid"
+                        .ShowDialog(Me)
+                        If .pcBrowRetString <> String.Empty Then DisplayRecords(.pcBrowRetString)
+                    End With
+                Case "Exit"
+                    IsExiting = True
+                    If Not pccalledbyverify Then
+                        With frmMenu
+                            .mnucompparameter.Enabled = True
+                            .mnCompany.Enabled = True
+                            .mnumandatory.Enabled = True
+                            .mnuResetDisplay.Enabled = True
+                            .mnuUtiUserGroupMast.Enabled = True
+                        End With
+                    End If
+                    Me.Close()
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+End Class
+
+Partial Public Class frmUtiUserMenuRole
+    ''' <summary>Set by User Level Approval before it shows the screen: the user to show.</summary>
+    Public pccalledbyverify As Boolean
+    Public pcuserid As String = ""
+
+    Private Sub frmUtiUserMenuRole_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        If pccalledbyverify Then DisplayRecords(pcuserid)
+    End Sub
+End Class

@@ -16,42 +16,6 @@ Imports DevExpress.Utils
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuUtiUserGroupMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiUserGroupMast.ItemClick
-        MainformDisplay()
-        frmutigroupmaster.MdiParent = Me
-        frmutigroupmaster.Show()
-        mnuUtiUserGroupMast.Enabled = False
-    End Sub
-
-    Private Sub mnuutiGroupVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiGroupVerify.ItemClick
-        MainformDisplay()
-        ' One verification form class serves several modes. gcverifyoption must be set before Show
-        ' so the form opens in GROUP mode.
-        Dim frm As New frmutiusergroupverify
-        frm.MdiParent = Me
-        frm.gcverifyoption = "GROUP"
-        frm.Show()
-        mnuutiGroupVerify.Enabled = False
-    End Sub
-
-    Private Sub mnuutiUserlevelVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiUserlevelVerify.ItemClick
-        MainformDisplay()
-        Dim frm As New frmutiusergroupverify
-        frm.MdiParent = Me
-        frm.gcverifyoption = "USER"
-        frm.Show()
-        mnuutiUserlevelVerify.Enabled = False
-    End Sub
-
-    Private Sub mnuutiProfileVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiProfileVerify.ItemClick
-        MainformDisplay()
-        Dim frm As New frmutiusergroupverify
-        frm.MdiParent = Me
-        frm.gcverifyoption = "PROFILE"
-        frm.Show()
-        mnuutiUserlevelVerify.Enabled = False
-    End Sub
-
     Private Sub mnuImpDalvezoXml_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoXml.ItemClick
         Dim FChecker As Boolean
         ' If Check_Checker returns False, the import form is not opened and the menu item stays

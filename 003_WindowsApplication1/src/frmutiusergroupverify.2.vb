@@ -66,6 +66,7 @@ Public Class frmutiusergroupverify
                 .mnuResetDisplay.Enabled = True
                 .mnuutiGroupVerify.Enabled = True
                 .mnuutiUserlevelVerify.Enabled = True
+                .mnuutiProfileVerify.Enabled = True
             End With
 
             moLdconn = Nothing

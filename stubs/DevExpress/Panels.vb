@@ -604,6 +604,7 @@ Namespace DevExpress.XtraTreeList
         Public Property [ReadOnly] As Boolean
         Public Property AllowIncrementalSearch As Boolean
         Public Property EnableFiltering As Boolean
+        Public Property AllowRecursiveNodeChecking As Boolean
     End Class
 
     ''' <summary>A tree of rows on a TreeView: appended nodes, or a table arranged by KeyFieldName/ParentFieldName.</summary>

@@ -159,11 +159,15 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
-    ''' <summary>NACH registration (through its role check), the agent master and User Level Setting open from their menu items and close on Exit.</summary>
+    ''' <summary>NACH registration (through its role check), the agent master, User Level Setting, User Group Master and the three approvals open from their menu items and close on Exit.</summary>
     <Theory>
     <InlineData("MnuNACHRegEntry", "frmNachRegistrationEntry")>
     <InlineData("mnuagent", "FrmAgentMaster")>
     <InlineData("mnuUtiuserlevel", "frmUtiUserMenuRole")>
+    <InlineData("mnuUtiUserGroupMast", "frmutigroupmaster")>
+    <InlineData("mnuutiGroupVerify", "frmutiusergroupverify")>
+    <InlineData("mnuutiProfileVerify", "frmutiusergroupverify")>
+    <InlineData("mnuutiUserlevelVerify", "frmutiusergroupverify")>
     Public Sub ScreenOpensFromItsMenuItemAndExits(item As String, screenName As String)
         Dim opened = Masters.Opened(item, screenName)
         Try
