@@ -226,3 +226,26 @@ BEGIN
   WHERE upper(cuserid) = lcuser;
   oresult := '99User ' || lcuser || ' Saved Successfully';
 END $$;
+
+-- The group (G), user level (U) and profile (P) approvals: the file (id|approve Y/N|reject Y/N|) that the screen
+-- sends marks each waiting row approved (Y) or rejected (R).
+CREATE PROCEDURE zensatro.sp_utiusergrpverify(OUT oresult varchar, icoption varchar, icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lctable varchar := CASE upper(icoption) WHEN 'G' THEN 'tblutigroup' WHEN 'U' THEN 'tblutiuser' WHEN 'P' THEN 'tblutioraprofile' END;
+  lckey varchar := CASE upper(icoption) WHEN 'G' THEN 'cgroupid' WHEN 'U' THEN 'cuserid' WHEN 'P' THEN 'cprofileid' END;
+  r text[];
+  n integer := 0;
+BEGIN
+  IF lctable IS NULL THEN oresult := '98Unknown option ' || coalesce(icoption, ''); RETURN; END IF;
+  FOR r IN SELECT string_to_array(line, '|')
+           FROM regexp_split_to_table(replace(pg_read_file(rtrim(icfiledir, '/') || '/' || ltrim(icfilename, '/')), U&'\FEFF', ''), E'\r?\n') AS line
+           WHERE replace(line, '|', '') <> '' LOOP
+    IF r[2] = 'Y' OR r[3] = 'Y' THEN
+      EXECUTE format('UPDATE zensatro.%I SET capproved = $1 WHERE %I = $2 AND capproved = ''N''', lctable, lckey)
+        USING CASE WHEN r[2] = 'Y' THEN 'Y' ELSE 'R' END, trim(r[1]);
+      n := n + 1;
+    END IF;
+  END LOOP;
+  oresult := '99' || n || ' Record(s) Updated Successfully';
+END $$;

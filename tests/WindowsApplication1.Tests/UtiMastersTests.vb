@@ -206,6 +206,32 @@ Public Class UtiMastersTests
     End Sub
 
     ''' <summary>
+    ''' User Group Approval lists the groups waiting for approval; the user ticks one and saves: the screen's file goes by
+    ''' FTP to the approval procedure and the group is approved.
+    ''' </summary>
+    <Fact>
+    Public Sub GroupApprovalApprovesTheTickedGroup()
+        Using New AdminUtilitiesTests.FtpReceiver()
+            Dim menu = Masters.LoggedInMenu()
+            LoginTests.Answering(Sub() menu.Dispose())
+            Dim execute = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+            execute.Invoke(Nothing, {"insert into tblutigroup (cgroupid, cgroupname, capproved) values ('GRP27', 'TELLERS', 'N')"})
+            Dim opened = Masters.Opened("mnuutiGroupVerify", "frmutiusergroupverify")
+            Dim screen = opened.Screen
+            Try
+                Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Masters.Member(screen, "grvwClient")
+                view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "CUSERGROUPID")) = "GRP27"), "NSELECTED", 1D)
+                Dim saved = Masters.Click(screen, "Save")
+                Assert.True(saved.Any(Function(m) m.Contains("Updated Successfully")), String.Join("|", saved))
+                Assert.Equal("Y", CStr(Masters.Rows("select capproved from tblutigroup where cgroupid = 'GRP27'").Rows(0)(0)))
+            Finally
+                Masters.Leave(opened)
+                execute.Invoke(Nothing, {"delete from tblutigroup where cgroupid = 'GRP27'"})
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' User Profile Setting opens from its menu item with the profile's inputs, the expected values offered in its combo
     ''' boxes; closing it gives its menu item back.
     ''' </summary>
