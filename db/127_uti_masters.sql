@@ -249,3 +249,11 @@ BEGIN
   END LOOP;
   oresult := '99' || n || ' Record(s) Updated Successfully';
 END $$;
+
+-- The Oracle-style user profiles that User Profile Approval lists while they wait (capproved 'N'), with the limits
+-- whose help texts CCMOracleProfile holds.
+CREATE TABLE zensatro.tblutioraprofile (
+  cprofileid varchar(30) PRIMARY KEY,
+  cfaillogattempt varchar(20), cpwdlifetime varchar(20), cpwdreusetime varchar(20), cpwdreusemax varchar(20),
+  cpwdlocktime varchar(20), cpwdgracetime varchar(20), nminpswlength numeric, cconcurrentsession varchar(1),
+  capproved varchar(1));
