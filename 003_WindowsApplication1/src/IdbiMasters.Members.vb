@@ -557,6 +557,18 @@ Partial Public Class frmidbiagentmast
         ctxtAgentCode.Focus()
     End Sub
 
+    ''' <summary>The navigator's buttons step through the agents by code; a step past either end does nothing.</summary>
+    Private Sub DNFillDisplay_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.NavigatorButtonClickEventArgs) Handles DNFillDisplay.ButtonClick
+        Dim lnPos As Integer = DNFillDisplay.Position
+        Select Case e.Button.ButtonType.ToString
+            Case "First" : lnPos = 0
+            Case "Last" : lnPos = moDataTable.Rows.Count - 1
+            Case "Next" : lnPos += 1
+            Case "Prev" : lnPos -= 1
+        End Select
+        If lnPos >= 0 And lnPos <= moDataTable.Rows.Count - 1 Then DisplayRecords(moDataTable.Rows(lnPos)(0).ToString)
+    End Sub
+
     ''' <summary>Opens the browse list of agents and shows the one picked.</summary>
     Private Sub frmidbiagentmast_frmBrowse() Handles Me.frmBrowse
         Dim loBrowse As New FrmCommonBrowse
