@@ -11,8 +11,7 @@ Imports DevExpress.XtraTab
 Partial Public Class frmAuditBrokerage
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim f As LDcommonFunctions
-    Private mblnCloseMe As Boolean
+    Dim f As New LDcommonFunctions
     Private Event GridViewSelectionChanged As BrokerageGridViewSelectionChanged
     Private Event TabSelectionChanged As BrokerageTabSelectionChanged
 

@@ -14,7 +14,12 @@ Imports DevExpress.XtraBars
 Partial Public Class frmAuditBrokerage
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private XAppearances1 As XAppearances
+    ' The form's appearances (moAppearances), which its first piece creates and the print and style routines read.
+    Private ReadOnly Property XAppearances1 As XAppearances
+        Get
+            Return moAppearances
+        End Get
+    End Property
 
     Private Sub cmdPrint_Click(sender As Object, e As EventArgs) Handles cmdPrint.Click
         ' Printing needs both a bound source and at least one row. Otherwise it returns quietly.

@@ -1,4 +1,3 @@
-Imports A = clientlevel.StartApp
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmAuditBrokerage

@@ -19,12 +19,6 @@ Partial Public Class frmMenu
         mnunsdlcharges.Enabled = False
     End Sub
 
-    Private Sub mnucytevoaudit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucytevoaudit.ItemClick
-        frmAuditBrokerage.MdiParent = Me
-        frmAuditBrokerage.Show()
-        mnucytevoaudit.Enabled = False
-    End Sub
-
     Private Sub mnuldglobalmodification_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldglobalmodification.ItemClick
         MainformDisplay()
         frmLDGlobalmodification.MdiParent = Me

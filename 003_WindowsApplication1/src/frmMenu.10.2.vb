@@ -144,4 +144,10 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnucytevoaudit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucytevoaudit.ItemClick
+        frmAuditBrokerage.MdiParent = Me
+        frmAuditBrokerage.Show()
+        mnucytevoaudit.Enabled = False
+    End Sub
+
 End Class

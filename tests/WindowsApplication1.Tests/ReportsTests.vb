@@ -232,6 +232,7 @@ Public Class ReportsTests
     <InlineData("mnuPCRReports", GetType(WindowsApplication1.frmPCRReports))>
     <InlineData("mnudailyDataVerify", GetType(WindowsApplication1.FrmDailyDataVerify))>
     <InlineData("mnuldclbrokaudittrailrpt", GetType(WindowsApplication1.frmAuditLDTrailReports))>
+    <InlineData("mnucytevoaudit", GetType(WindowsApplication1.frmAuditBrokerage))>
     Public Sub ReportScreenOpensForItsMenuItem(item As String, screen As Type)
         Using menu = LoggedInMenu()
             Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
@@ -338,6 +339,21 @@ Public Class ReportsTests
             Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Show", "BarManagerRptAll")))
             Assert.Equal(0, tabs.TabPages.Count)
             Assert.Single(LoginTests.Answering(Sub() Toolbar(screen, "Close", "BarManagerRptAll")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BrokerageAuditListsItsReportTypesAndStopsOnTheOtherProgramsQuery()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmAuditBrokerage)(menu, "mnucytevoaudit")
+            Dim types = CType(Member(screen, "ccboReportType"), DevExpress.XtraEditors.ComboBoxEdit)
+            Assert.Equal(5, types.Properties.Items.Count)
+            Assert.Equal("Audit Commission Result", types.Text)
+            ' Refresh sends the other program's SQL Server query (WITH (NOLOCK), its remittance tables): the error is shown.
+            Assert.Single(LoginTests.Answering(Sub() CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            Assert.Equal(0, CType(Member(screen, "grvwAuditBankDetails"), DevExpress.XtraGrid.Views.Grid.GridView).RowCount)
+            ' Exit asks before it closes the screen.
+            Assert.Single(LoginTests.Answering(Sub() CType(Member(screen, "cmdExit"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
         End Using
     End Sub
 End Class
