@@ -352,3 +352,8 @@ INSERT INTO zensatro.tbl_audit VALUES
  'Carry forward brokerage checked', 'C0001'),
 (2, 'CLIENT BROKERAGE', DATE '2026-01-06', '11:00:00', DATE '2026-01-06', '11:05:00', 'OPERATOR1', 'OPERATOR ONE',
  'Delivery brokerage checked', 'C0002');
+
+-- The common report's form inventory (ComRptInventory) lists the forms taken in: one unused form of a series of its own.
+INSERT INTO zensatro.tblinventory (nserialno, dentrydate, naccounttype, cdoctype, cformseries, cformnumber, cbranchcode,
+    cformstatus, cremarks, cmaker) VALUES
+(9001, DATE '2020-01-05', 1, 'KYC', 'RPT', 'RPT0001', 'HO', 'UNUSED', 'Reports seed', 'CCMADMIN');

@@ -152,7 +152,8 @@ Public Class ReportsTests
                 {"mnurptckycmodify", "KRA Entity", "CVLKRA"},
                 {"mnurptutiuserlogon", "Machine IP", "127.0.0.2"},
                 {"mnuRptuserLoginDetails", "UserName", "OPERATOR1"},
-                {"mnuCDDClientAuditRpt", "New PAN Number", "ABCPR1234K"}}
+                {"mnuCDDClientAuditRpt", "New PAN Number", "ABCPR1234K"},
+                {"mnuRptInventory", "Form Number", "RPT0001"}}
         End Get
     End Property
 
