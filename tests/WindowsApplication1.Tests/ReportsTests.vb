@@ -153,7 +153,9 @@ Public Class ReportsTests
                 {"mnurptutiuserlogon", "Machine IP", "127.0.0.2"},
                 {"mnuRptuserLoginDetails", "UserName", "OPERATOR1"},
                 {"mnuCDDClientAuditRpt", "New PAN Number", "ABCPR1234K"},
-                {"mnuRptInventory", "Form Number", "RPT0001"}}
+                {"mnuRptInventory", "Form Number", "RPT0001"},
+                {"mnurptverify", "CLIENTCODE", "RPTVER1"},
+                {"mnurptnverify", "CLIENTCODE", "RPTUNV1"}}
         End Get
     End Property
 
