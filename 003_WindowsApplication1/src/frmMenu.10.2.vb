@@ -144,6 +144,12 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnucytevoaudit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucytevoaudit.ItemClick
+        frmAuditBrokerage.MdiParent = Me
+        frmAuditBrokerage.Show()
+        mnucytevoaudit.Enabled = False
+    End Sub
+
     Private Sub mnuSetupAccounts_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSetupAccounts.ItemClick
         MainformDisplay()
         frmSetupAccounts.MdiParent = Me
