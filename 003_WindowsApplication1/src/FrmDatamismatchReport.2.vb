@@ -19,7 +19,7 @@ Partial Public Class FrmDatamismatchReport
     Dim mbClosed As Boolean
 
     Dim Ldsubtype As String
-    Dim chkcmbbolStatus As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Dim chkcmbbolStatus As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
 
 #Region "Shortcut Key Option"
 
