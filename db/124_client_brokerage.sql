@@ -85,11 +85,10 @@ CREATE TABLE zensatro.tblcdslclfess (ncommonclientnumber numeric, cfeesmaincode 
     dtodate date);
 CREATE TABLE dpcdsl.tblclientfee (cfeesmaincode varchar(4000));
 INSERT INTO dpcdsl.tblclientfee (cfeesmaincode) VALUES ('CDSLGEN'), ('CDSLSTAFF');
--- The first seeded clients' fees (the screen opens on the first client of its navigator).
 INSERT INTO zensatro.tblnsdlclfess (ncommonclientnumber, cfeesmaincode, dfromdate, dtodate) VALUES
-(1, 'NSDLGEN', DATE '2026-04-01', DATE '2027-03-31'), (2401, 'NSDLGEN', DATE '2026-04-01', DATE '2027-03-31');
+(2401, 'NSDLGEN', DATE '2026-04-01', DATE '2027-03-31');
 INSERT INTO zensatro.tblcdslclfess (ncommonclientnumber, cfeesmaincode, dfromdate, dtodate) VALUES
-(1, 'CDSLGEN', DATE '2026-04-01', DATE '2027-03-31'), (2401, 'CDSLGEN', DATE '2026-04-01', DATE '2027-03-31');
+(2401, 'CDSLGEN', DATE '2026-04-01', DATE '2027-03-31');
 
 -- Client brokerage slab verify and transmit (frmLDBrokSlabClientverify, the two menu items of modified brokerage): a
 -- client's L&D brokerage master changed and waiting for its verification (I), and one verified, waiting for its

@@ -159,19 +159,16 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
-    ''' <summary>Client fees modification opens on its navigator's first client and shows that client's NSDL and CDSL fee codes.</summary>
+    ''' <summary>Client fees modification shows the client the quick search (F10) hands it: its NSDL and CDSL fee codes.</summary>
     <Fact>
     Public Sub ClientFeesModificationShowsAClientsFees()
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu("mnuClientFeesMidification", shown)
         Try
-            Dim client = screen.GetType().GetField("mcCommonClient", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen).ToString()
+            LoginTests.Answering(Sub() CType(screen, WindowsApplication1.FrmClientFeesModification).DisplayRecords("2401"))
             Dim nsdl = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwNSDLFeesDetails")
-            Dim expected = OtherMastersTests.Rows("select cfeesmaincode from tblnsdlclfess where ncommonclientnumber = " & client & " order by dtodate").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToList()
-            Assert.NotEmpty(expected)
-            Assert.Equal(expected, Enumerable.Range(0, nsdl.RowCount).Select(Function(i) CStr(nsdl.GetRowCellValue(i, "CFEESMAINCODE"))).ToList())
-            Dim cdsl = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCDSLFeesDetails")
-            Assert.Equal(1, cdsl.RowCount)
+            Assert.Equal({"NSDLGEN"}, Enumerable.Range(0, nsdl.RowCount).Select(Function(i) CStr(nsdl.GetRowCellValue(i, "CFEESMAINCODE"))).ToList())
+            Assert.Equal(1, Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCDSLFeesDetails").RowCount)
         Finally
             Close(screen)
         End Try
