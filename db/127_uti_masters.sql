@@ -191,3 +191,69 @@ CREATE TABLE zensatro.tblnachregentry (
   cutilitycode varchar(30), csponserbankcode varchar(20), namount numeric, dstartdate date, denddate date, cfrequency varchar(30),
   cdebittype varchar(30), crefno1 varchar(30), crefno2 varchar(30), cuntilcancel varchar(1), cnoofinstallment varchar(5),
   cifsccode varchar(20), cstatus varchar(20), cstatusremark varchar(100), dactivationdate date);
+
+-- User Level Setting (frmUtiUserMenuRole): add (I), change (U) or delete (D) a UTI user: its tblutiuser row, which
+-- waits for User Level Approval (capproved 'N'), and its login, locked (NOLOGIN) as the screen says.
+CREATE PROCEDURE zensatro.sp_uticreateuser(OUT oresult varchar, icuact varchar, icuserid varchar, icpassword varchar,
+    icusername varchar, icdepartment varchar, icuserlevel varchar, icgroupid varchar, icuserlock varchar,
+    icuserbranch varchar, icuserbankid varchar, icuseremailid varchar, icloginstatus varchar, icuseridstatus varchar,
+    icpwdexpire varchar, idinactivefrom varchar, idinactiveto varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcuser varchar := upper(trim(icuserid));
+BEGIN
+  IF coalesce(lcuser, '') = '' THEN oresult := '98User id cannot be empty'; RETURN; END IF;
+  IF upper(icuact) = 'D' THEN
+    DELETE FROM zensatro.tblutiuser WHERE upper(cuserid) = lcuser;
+    EXECUTE format('DROP ROLE IF EXISTS %I', lower(lcuser));
+    oresult := '99User ' || lcuser || ' Deleted Successfully'; RETURN;
+  END IF;
+  IF upper(icuact) = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.tblutiuser WHERE upper(cuserid) = lcuser) THEN
+      oresult := '98User ' || lcuser || ' already exists'; RETURN;
+    END IF;
+    IF NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = lower(lcuser)) THEN
+      EXECUTE format('CREATE ROLE %I LOGIN PASSWORD %L', lower(lcuser), lower(icpassword));
+    END IF;
+    INSERT INTO zensatro.tblutiuser (cuserid, capproved, ccreatedby, dcreateddate) VALUES (lcuser, 'N', session_user, current_date);
+  ELSIF coalesce(trim(icpassword), '') <> '' THEN
+    EXECUTE format('ALTER ROLE %I PASSWORD %L', lower(lcuser), lower(icpassword));
+  END IF;
+  EXECUTE format('ALTER ROLE %I %s', lower(lcuser), CASE WHEN icuserlock = 'Y' THEN 'NOLOGIN' ELSE 'LOGIN' END);
+  UPDATE zensatro.tblutiuser SET cusername = icusername, cdepartment = icdepartment, cgroupid = icgroupid,
+      cuserlock = icuserlock, cuserbranch = icuserbranch, cuserbankid = icuserbankid, cuseremailid = icuseremailid,
+      cloginstatus = icloginstatus, cuseridstatus = icuseridstatus, cpswdexpired = icpwdexpire
+  WHERE upper(cuserid) = lcuser;
+  oresult := '99User ' || lcuser || ' Saved Successfully';
+END $$;
+
+-- The group (G), user level (U) and profile (P) approvals: the file (id|approve Y/N|reject Y/N|) that the screen
+-- sends marks each waiting row approved (Y) or rejected (R).
+CREATE PROCEDURE zensatro.sp_utiusergrpverify(OUT oresult varchar, icoption varchar, icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lctable varchar := CASE upper(icoption) WHEN 'G' THEN 'tblutigroup' WHEN 'U' THEN 'tblutiuser' WHEN 'P' THEN 'tblutioraprofile' END;
+  lckey varchar := CASE upper(icoption) WHEN 'G' THEN 'cgroupid' WHEN 'U' THEN 'cuserid' WHEN 'P' THEN 'cprofileid' END;
+  r text[];
+  n integer := 0;
+BEGIN
+  IF lctable IS NULL THEN oresult := '98Unknown option ' || coalesce(icoption, ''); RETURN; END IF;
+  FOR r IN SELECT string_to_array(line, '|')
+           FROM regexp_split_to_table(replace(pg_read_file(rtrim(icfiledir, '/') || '/' || ltrim(icfilename, '/')), U&'\FEFF', ''), E'\r?\n') AS line
+           WHERE replace(line, '|', '') <> '' LOOP
+    IF r[2] = 'Y' OR r[3] = 'Y' THEN
+      EXECUTE format('UPDATE zensatro.%I SET capproved = $1 WHERE %I = $2 AND capproved = ''N''', lctable, lckey)
+        USING CASE WHEN r[2] = 'Y' THEN 'Y' ELSE 'R' END, trim(r[1]);
+      n := n + 1;
+    END IF;
+  END LOOP;
+  oresult := '99' || n || ' Record(s) Updated Successfully';
+END $$;
+
+-- The Oracle-style user profiles that User Profile Approval lists while they wait (capproved 'N'), with the limits
+-- whose help texts CCMOracleProfile holds.
+CREATE TABLE zensatro.tblutioraprofile (
+  cprofileid varchar(30) PRIMARY KEY,
+  cfaillogattempt varchar(20), cpwdlifetime varchar(20), cpwdreusetime varchar(20), cpwdreusemax varchar(20),
+  cpwdlocktime varchar(20), cpwdgracetime varchar(20), nminpswlength numeric, cconcurrentsession varchar(1),
+  capproved varchar(1));

@@ -167,3 +167,18 @@ Namespace Global
         End Function
     End Class
 End Namespace
+
+Namespace Global
+    ''' <summary>The reference master's reader: caption n is the string at offset n of the hidden table.</summary>
+    Public NotInheritable Class CCMMsg
+        Public Shared Function FormCaption(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
+    ''' <summary>FrmCDSLCompany's designer reads its captions as EncodedText.Decode(n): the string at offset n.</summary>
+    Public NotInheritable Class EncodedText
+        Public Shared Function Decode(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
+End Namespace

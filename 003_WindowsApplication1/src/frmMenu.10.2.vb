@@ -150,4 +150,11 @@ Partial Public Class frmMenu
         mnucytevoaudit.Enabled = False
     End Sub
 
+    Private Sub mnuSetupAccounts_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSetupAccounts.ItemClick
+        MainformDisplay()
+        frmSetupAccounts.MdiParent = Me
+        frmSetupAccounts.Show()
+        mnuSetupAccounts.Enabled = False
+    End Sub
+
 End Class

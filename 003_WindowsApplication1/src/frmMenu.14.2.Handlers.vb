@@ -16,51 +16,6 @@ Imports DevExpress.Utils
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuUtiuserlevel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiuserlevel.ItemClick
-        MainformDisplay()
-        ' The form's default instance is shown. The menu item is disabled so the same instance is
-        ' not opened again from here.
-        frmUtiUserMenuRole.MdiParent = Me
-        frmUtiUserMenuRole.Show()
-        mnuUtiuserlevel.Enabled = False
-    End Sub
-
-    Private Sub mnuUtiUserGroupMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiUserGroupMast.ItemClick
-        MainformDisplay()
-        frmutigroupmaster.MdiParent = Me
-        frmutigroupmaster.Show()
-        mnuUtiUserGroupMast.Enabled = False
-    End Sub
-
-    Private Sub mnuutiGroupVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiGroupVerify.ItemClick
-        MainformDisplay()
-        ' One verification form class serves several modes. gcverifyoption must be set before Show
-        ' so the form opens in GROUP mode.
-        Dim frm As New frmutiusergroupverify
-        frm.MdiParent = Me
-        frm.gcverifyoption = "GROUP"
-        frm.Show()
-        mnuutiGroupVerify.Enabled = False
-    End Sub
-
-    Private Sub mnuutiUserlevelVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiUserlevelVerify.ItemClick
-        MainformDisplay()
-        Dim frm As New frmutiusergroupverify
-        frm.MdiParent = Me
-        frm.gcverifyoption = "USER"
-        frm.Show()
-        mnuutiUserlevelVerify.Enabled = False
-    End Sub
-
-    Private Sub mnuutiProfileVerify_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutiProfileVerify.ItemClick
-        MainformDisplay()
-        Dim frm As New frmutiusergroupverify
-        frm.MdiParent = Me
-        frm.gcverifyoption = "PROFILE"
-        frm.Show()
-        mnuutiUserlevelVerify.Enabled = False
-    End Sub
-
     Private Sub mnuImpDalvezoXml_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoXml.ItemClick
         Dim FChecker As Boolean
         ' If Check_Checker returns False, the import form is not opened and the menu item stays
@@ -130,13 +85,6 @@ Partial Public Class frmMenu
         frmDalvezoBlockSeries.MdiParent = Me
         frmDalvezoBlockSeries.Show()
         mnuDalvezoSeriesBlock.Enabled = False
-    End Sub
-
-    Private Sub mnuUtiuserprofile_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiuserprofile.ItemClick
-        MainformDisplay()
-        FrmOracleProfile.MdiParent = Me
-        FrmOracleProfile.Show()
-        mnuUtiuserprofile.Enabled = False
     End Sub
 
 End Class

@@ -283,10 +283,14 @@ Public Class AdminUtilitiesTests
 
     ''' <summary>Company Parameter's Edit, then Save: a feature switched on without its value is refused with the screen's
     ''' message; a changed parameter goes to the database (its files by FTP, its values by the server command) and
-    ''' shows again when the screen opens anew.</summary>
-    <Fact>
-    Public Sub CompanyParameterIsEditedSavedAndShownAgain()
-        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+    ''' shows again when the screen opens anew; after an HO login and after a Branch login, whose calls go through the
+    ''' service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub CompanyParameterIsEditedSavedAndShownAgain(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345", branch)
         Try
             Using New FtpReceiver()
                 Dim screen = Open(Of WindowsApplication1.frmParameter)(menu, "mnucompparameter")
@@ -310,10 +314,12 @@ Public Class AdminUtilitiesTests
                 Assert.Equal("2121", screen.Controls.Find("ntxtportnumber", True)(0).Text)
             End Using
         Finally
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
             For Each f In menu.MdiChildren
                 f.Dispose()
             Next
             menu.Dispose()
+            If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
         End Try
     End Sub
 
@@ -807,6 +813,71 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
+    ''' <summary>Dishonor Entry lists the uncleared cheques (the L&amp;D cash book's receipts the bank has not reconciled
+    ''' some trading days on), exports their return schemes' brokerage and marks them reversed.</summary>
+    <Fact>
+    Public Sub DishonorEntryListsTheUnclearedChequesOfTheCashBookAndExportsThem()
+        Dim folder = Path.Combine(Path.GetTempPath(), "dishonour-export")
+        Directory.CreateDirectory(folder)
+        For Each old In Directory.GetFiles(folder)
+            File.Delete(old)
+        Next
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmDishonorEntry)(menu, "mnuDishonorExport")
+            CType(Member(screen, "lefirm"), DevExpress.XtraEditors.LookUpEdit).EditValue = "1"
+            CType(Member(screen, "leOption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Cheque Uncleared"
+            Dim refresh = CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton)
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Dim rows = CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows
+            Assert.Equal({"C0002 654321"}, rows.Cast(Of DataRow).Select(Function(r) r("CLIENT_CODE") & " " & r("CCHEQUENUMBER")))
+            CType(Member(screen, "SaveFileDialog1"), SaveFileDialog).InitialDirectory = folder
+            Assert.Equal({"Do You Want To Generate the File", "Cheque Status Updated Successfully"}, AnsweringYes(Sub() CType(Member(screen, "cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick(), folder))
+            Assert.Contains("Y~654321", File.ReadAllText(Directory.GetFiles(folder, "ChequeUncleared_BrokReduDeli*.Csv").Single()))
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Assert.Empty(CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+            For Each written In Directory.GetFiles(folder)
+                File.Delete(written)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>Dishonor Entry lists the bounced cheques (a cash book reversal of a client's receipt cheque) of the firm
+    ''' asked for, and after the export they are marked reversed and listed no more.</summary>
+    <Fact>
+    Public Sub DishonorEntryListsTheBouncedChequesOfTheCashBookAndMarksThemReversed()
+        Dim folder = Path.Combine(Path.GetTempPath(), "dishonour-export")
+        Directory.CreateDirectory(folder)
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmDishonorEntry)(menu, "mnuDishonorExport")
+            ' The clients' L&D firm (db/129's F01).
+            CType(Member(screen, "lefirm"), DevExpress.XtraEditors.LookUpEdit).EditValue = "F01"
+            CType(Member(screen, "leOption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Cheque Bounce"
+            Dim refresh = CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton)
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Dim rows = CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows
+            Assert.Equal({"C0001 345678 R-345678"}, rows.Cast(Of DataRow).Select(Function(r) r("CLIENT_CODE") & " " & r("CCHEQUENUMBER") & " " & r("CREVERSALCHEQUENUMBER")))
+            CType(Member(screen, "SaveFileDialog1"), SaveFileDialog).InitialDirectory = folder
+            Assert.Contains("Cheque Status Updated Successfully", AnsweringYes(Sub() CType(Member(screen, "cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick(), folder))
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Assert.Empty(CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+            For Each written In Directory.GetFiles(folder)
+                File.Delete(written)
+            Next
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SendSmsSavesTheMessagesOfItsTypes()
         Using ftp As New FtpReceiver()
@@ -828,6 +899,58 @@ Public Class AdminUtilitiesTests
                     f.Dispose()
                 Next
                 menu.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Send SMS sends the default message to a client it lists, through the gateway of provider 5 (here a
+    ''' small one on 127.0.0.1 that answers success), and logs the message with the gateway's answer.</summary>
+    <Fact>
+    Public Sub SendSmsSendsToATickedClientThroughTheGatewayAndLogsIt()
+        Dim execute = Sub(sql As String) GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {sql})
+        Dim sent As New List(Of String)
+        Using gateway As New HttpListener()
+            gateway.Prefixes.Add("http://127.0.0.1:8733/sms/")
+            gateway.Start()
+            Dim serve As New Threading.Thread(Sub()
+                                                  Try
+                                                      Do
+                                                          Dim c = gateway.GetContext()
+                                                          SyncLock sent
+                                                              sent.Add(c.Request.QueryString("mobile") & " " & c.Request.QueryString("text"))
+                                                          End SyncLock
+                                                          Dim reply = Text.Encoding.UTF8.GetBytes("{""status"":""success""}")
+                                                          c.Response.OutputStream.Write(reply, 0, reply.Length)
+                                                          c.Response.Close()
+                                                      Loop
+                                                  Catch ex As Exception When TypeOf ex Is HttpListenerException OrElse TypeOf ex Is ObjectDisposedException
+                                                  End Try
+                                              End Sub) With {.IsBackground = True}
+            serve.Start()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                execute("DELETE FROM tblsmsprovider WHERE nsmsprovider = 5")
+                execute("INSERT INTO tblsmsprovider (nsmsprovider, csmsproviderlink, csmsuseridcaption, csmsuserid, csmsuserpwdcaption, csmsuserpwd, cphonenocaption, ctextcaption, cmessagesender) VALUES (5, 'http://127.0.0.1:8733/sms/?', 'user', 'ccm', 'password', 'ccm', 'mobile', 'text', 'CCMSMS')")
+                Dim screen = Open(Of WindowsApplication1.frmSendSMS)(menu, "mnuSendSMS")
+                Dim table = Function(grid As String) CType(CType(Member(screen, grid), DevExpress.XtraGrid.GridControl).DataSource, DataView).Table
+                table("grConSMSType").Select("NSMSTYPE = 1").Single()("Select") = 1D
+                For Each message As DataRow In table("grConMessage").Rows
+                    message("Message") = "Your account is opened"
+                Next
+                CType(Member(screen, "chkDefaultMessage"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                Assert.Empty(AnsweringYes(Sub() Toolbar(screen, "Refresh")))
+                table("grconSMSDetail").Select("CCLIENTCODE = 'C0001'").Single()("SENDSMS") = 1D
+                Assert.Equal({"SMS Details updated successfully"}, AnsweringYes(Sub() Toolbar(screen, "Send SMS")))
+                Assert.Equal({"9800000001 Your account is opened"}, sent)
+                Dim logged = table("grconViewLog").Select("[Client Code] = 'C0001'").Last()
+                Assert.Equal({"9800000001", "Message Sent Successfully"}, {logged("Mobile No"), logged("Returned Message")})
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+                execute("DELETE FROM tblsmsprovider WHERE nsmsprovider = 5")
+                gateway.Stop()
             End Try
         End Using
     End Sub

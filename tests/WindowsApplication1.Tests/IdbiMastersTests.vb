@@ -26,6 +26,8 @@ Public Class IdbiMastersTests
     <InlineData("mnuNorbenoTeamLeaderAgent", "frmidbiteamleaderagentmast", "ctxtTeamleaderagentcode", "ctxtTeamleaderagentname", "tblidbiteamleaderagent", "cteamleaderagentcode", "cteamleaderagentname", "TA1", "TA2", "Rodrigues", "Colaco", "Rodrigo", "leBranchCode=SBR;leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;leAgentCode=RET;ctxtAddress1=Campal;ctxtPinCode=403001;ctxtCountry=India;ctxtPanNumber=ABCPR1234K")>
     <InlineData("mnuNorbenoDSA", "frmidbidsamast", "ctxtDSACode", "ctxtDSAName", "tblidbidsa", "cdsacode", "cdsaname", "DA1", "DA2", "Prabhu", "Borkar", "Prabhudesai", "leRegionCode=WR;leBranchCode=SBR;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Ponda;ctxtPinCode=403401;ctxtCountry=India")>
     <InlineData("mnuNorbenoAgent", "frmidbiagentmast", "ctxtAgentCode", "ctxtAgentName", "tblidbiagent", "cagentcode", "cagentname", "AG1", "AG2", "Naik", "Gaonkar", "Nayak", "leRegionCode=WR;leCityCode=PNJ;leBranchCode=SBR;leTeamLeaderDSTCode=TLA;leAgentCategoryCode=RET;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Porvorim;ctxtPinCode=403521;ctxtCountry=India;ctxtPANNumber=ABCPN1234K")>
+    <InlineData("mnuNorbenoFranchisee", "frmidbifranchiseemast", "ctxtFranchiseeCode", "ctxtFranchiseeName", "tblidbifranchisee", "cfranchiseecode", "cfranchiseename", "FR1", "FR2", "Dessai", "Sawant", "Desai", "leRegionCode=WR;leBranchCode=SBR;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Calangute;ctxtPinCode=403516;ctxtCountry=India")>
+    <InlineData("mnuidbisourcebankbranch", "frmidbisourcebkbrmast", "ctxtSbkbrCode", "ctxtSbkbrname", "tblidbisourcebkbr", "csbkbrcode", "csbkbrname", "BB1", "BB2", "Mapusa", "Vasco", "Mapuca", "leRegionCode=WR;leCityCode=PNJ;leBankCode=SBK;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Market;ctxtPincode=403507;ctxtCountry=India")>
     <InlineData("mnuNorbenoState", "frmNORBENOStateMast", "ctxtStateCode", "ctxtStateName", "tblnorbenostate", "cstatecode", "cstatename", "MH", "GJ", "Maharashtra", "Gujarat", "Mumbai")>
     Public Sub MasterAddsFindsModifiesAndDeletesThroughItsToolbar(item As String, screenName As String, codeBox As String, nameBox As String, table As String,
                                                                  codeColumn As String, nameColumn As String, first As String, second As String,
@@ -69,6 +71,40 @@ Public Class IdbiMastersTests
             OtherMastersTests.Click(screen, "Delete")
             Assert.Equal(0, Rows($"select 1 from {table} where {codeColumn} = '{second}'").Rows.Count)
             Assert.Equal(1, Rows($"select 1 from {table} where {codeColumn} = '{first}'").Rows.Count)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The region master through its toolbar: add two regions and save each, pick the first in the grid of regions,
+    ''' rename it and save, pick the second and delete it, exit.
+    ''' </summary>
+    <Fact>
+    Public Sub RegionMasterAddsChangesAndDeletesThroughItsToolbarAndGrid()
+        Dim opened = OtherMastersTests.Opened("mnuNorbenoRegion", "frmNORBENORegionMast")
+        Dim screen = opened.Screen
+        Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, "grVwmaindata")
+        Dim pick = Sub(code As String) grid.FocusedRowHandle = Enumerable.Range(0, grid.RowCount).First(Function(r) CStr(grid.GetRowCellValue(r, "regioncode")) = code)
+        Try
+            For Each row In {("ER", "EASTERN"), ("CR", "CENTRAL")}
+                OtherMastersTests.Click(screen, "Add")
+                OtherMastersTests.Type(screen, "cTxtRegionCode", row.Item1)
+                OtherMastersTests.Type(screen, "cTxtRegionName", row.Item2)
+                Assert.Contains("Record Saved Successfully", OtherMastersTests.Click(screen, "Save"))
+            Next
+            pick("ER")
+            Assert.Equal("EASTERN", CStr(OtherMastersTests.Member(screen, "cTxtRegionName").Text))
+            OtherMastersTests.Click(screen, "Edit")
+            OtherMastersTests.Type(screen, "cTxtRegionName", "EAST")
+            Assert.Contains("Record Updated Successfully", OtherMastersTests.Click(screen, "Save"))
+            Assert.Equal("EAST", CStr(Rows("select cregionname from tblidbiregion where cregioncode = 'ER'").Rows(0)(0)))
+
+            pick("CR")
+            OtherMastersTests.Click(screen, "Delete")
+            Assert.Equal(0, Rows("select 1 from tblidbiregion where cregioncode = 'CR'").Rows.Count)
+            OtherMastersTests.Click(screen, "Exit")
+            Assert.True(screen.IsDisposed AndAlso opened.Button.Enabled)
         Finally
             OtherMastersTests.Leave(opened)
         End Try

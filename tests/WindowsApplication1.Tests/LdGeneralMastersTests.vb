@@ -8,10 +8,14 @@ Public Class LdGeneralMastersTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static
 
     ''' <summary>Logs in as frmLogin does and gives frmMenu, the default instance the screens name.</summary>
-    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            Assert.Empty(LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()))
+            Assert.Empty(LoginTests.Answering(Sub()
+                                                  ok = login.OnLoginLoad()
+                                                  If branch Then Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 1)
+                                                  ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                              End Sub))
             Assert.True(ok)
         End Using
         Dim forms = Program.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Any).GetValue(Nothing)
@@ -46,6 +50,8 @@ Public Class LdGeneralMastersTests
     <InlineData("mnulddealer", "frmLDDealermaster")>
     <InlineData("mnuldzonal", "frmLDZonalmaster")>
     <InlineData("mnulddefaultfamilysetting", "frmLdFamilysetting")>
+    <InlineData("mnuldrefmast", "frmLdReferenceMaster")>
+    <InlineData("mnuSetupAccounts", "frmSetupAccounts")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
@@ -286,5 +292,130 @@ Public Class LdGeneralMastersTests
             Next
             item.Enabled = True
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub FamilySettingStartsAnEntryAndChecksItsFirmBranchAndFamily()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnulddefaultfamilysetting", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLdFamilysetting")
+            Dim bar As DevExpress.XtraBars.BarManager = Field(screen, "brMainMenu")
+            Dim press = Function(name As String, reply As String) Replying(reply, Sub()
+                                                                                    bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = name).PerformClick()
+                                                                                    Application.DoEvents()
+                                                                                End Sub)
+            ' Save starts a new entry (after its question); Confirm checks the firm, branch and family in turn.
+            Assert.Contains(press("sf_btnSave", "Yes"), Function(m) m.Contains("Do you want to continue?"))
+            Assert.Contains(press("sf_btnConfirm", "OK"), Function(m) m.Contains("Please Select the Firm Name"))
+            Field(screen, "leldfirmname").EditValue = "1"
+            Assert.Contains(press("sf_btnConfirm", "OK"), Function(m) m.Contains("Please Select the Branch.."))
+            Field(screen, "ctxtbranchcode").Text = "HO"
+            Assert.Contains(press("sf_btnConfirm", "OK"), Function(m) m.Contains("Please Select the Family Code"))
+            ' The rest of the save reads the family's grids, which its hidden-string queries fill (README).
+            ' Close asks first, closes the screen and gives the menu item back.
+            item.Enabled = False
+            Assert.Contains(press("sf_btnclose", "Yes"), Function(m) m.Contains("Do you want to close this screen?"))
+            Assert.True(screen.IsDisposed)
+            Assert.True(item.Enabled)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReferenceMasterExitsAndGivesItsMenuItemBack()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldrefmast", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLdReferenceMaster")
+            Assert.False(item.Enabled)
+            ' Its records, which Add and the navigator need, come from the hidden string table (README); Exit asks first.
+            Assert.Contains(Click(screen, "Exit", "Yes"), Function(m) m.Contains("Do You Want To Exit ?"))
+            Assert.True(screen.IsDisposed)
+            Assert.True(item.Enabled)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SetupAccountsAddAsksForTheFirmBeforeItsSave()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuSetupAccounts", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmSetupAccounts")
+            Dim bar As DevExpress.XtraBars.BarManager = Field(screen, "BrMainMenu")
+            Dim press = Function(name As String, reply As String) Replying(reply, Sub()
+                                                                                    bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = name).PerformClick()
+                                                                                    Application.DoEvents()
+                                                                                End Sub)
+            ' Exit asks first (No keeps the screen); Add (through its role check) opens a new account for the firms to be
+            ' chosen; Save wants the firm first.
+            Assert.Contains(press("Exit", "No"), Function(m) m.Contains("Do You Want To Exit"))
+            Assert.False(screen.IsDisposed)
+            press("Add", "OK")
+            Assert.True(CType(Field(screen, "ccboFirmnumber"), Control).Visible)
+            Assert.Contains(press("Save", "OK"), Function(m) m.Contains("Firm number not be left blank"))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
+    ' On a Branch login the zonal master saves and deletes a zone through the service's host.
+    <Fact>
+    Public Sub ZonalMasterSavesAndDeletesThroughTheServiceOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim menu As WindowsApplication1.frmMenu = Nothing
+            Dim item As DevExpress.XtraBars.BarItem = Nothing
+            Try
+                menu = LoggedInMenu(branch:=True)
+                item = menu.GetType().GetProperty("mnuldzonal", Any).GetValue(menu)
+                Replying("OK", Sub()
+                                   item.PerformClick()
+                                   Application.DoEvents()
+                               End Sub)
+                Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLDZonalmaster")
+                Click(screen, "Add", "OK")
+                Field(screen, "chkCboEditFirmNo").EditValue = "1"
+                Field(screen, "ctxtZonalCode").Text = "BRZON"
+                Field(screen, "ctxtZonalName").Text = "Branch Zone"
+                Assert.Contains("ZENSATRO - Ld Zonal Master: Saved Successfully.", Click(screen, "Save", "Yes"))
+                Dim grid = Rows(Field(screen, "grConAllData"))
+                Replying("OK", Sub() Field(screen, "grVWAllData").FocusedRowHandle = grid.Rows.IndexOf(grid.Select("Code = 'BRZON'").Single()))
+                Assert.Contains("ZENSATRO - Ld Zonal Master: Deleted Successfully.", Click(screen, "Delete", "Yes"))
+                Assert.Empty(Rows(Field(screen, "grConAllData")).Select("Code = 'BRZON'"))
+            Finally
+                Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If menu IsNot Nothing Then
+                    For Each f In menu.MdiChildren
+                        f.Dispose()
+                    Next
+                End If
+                If item IsNot Nothing Then item.Enabled = True
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
     End Sub
 End Class

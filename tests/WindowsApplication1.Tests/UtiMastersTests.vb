@@ -159,16 +159,91 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
-    ''' <summary>NACH registration (through its role check) and the agent master open from their menu items and close on Exit.</summary>
+    ''' <summary>NACH registration (through its role check), the agent master, User Level Setting, User Group Master and the three approvals open from their menu items and close on Exit.</summary>
     <Theory>
     <InlineData("MnuNACHRegEntry", "frmNachRegistrationEntry")>
     <InlineData("mnuagent", "FrmAgentMaster")>
+    <InlineData("mnuUtiuserlevel", "frmUtiUserMenuRole")>
+    <InlineData("mnuUtiUserGroupMast", "frmutigroupmaster")>
+    <InlineData("mnuutiGroupVerify", "frmutiusergroupverify")>
+    <InlineData("mnuutiProfileVerify", "frmutiusergroupverify")>
+    <InlineData("mnuutiUserlevelVerify", "frmutiusergroupverify")>
     Public Sub ScreenOpensFromItsMenuItemAndExits(item As String, screenName As String)
         Dim opened = Masters.Opened(item, screenName)
         Try
             Assert.False(opened.Button.Enabled)
             Masters.Click(opened.Screen, "Exit")
             Assert.True(opened.Screen.IsDisposed)
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' User Level Setting adds a user: Add, the user's id, name, password (twice) and approved group, Save; the user
+    ''' waits for approval in tblutiuser and has a login.
+    ''' </summary>
+    <Fact>
+    Public Sub UserLevelSettingAddsAUserForApproval()
+        Dim opened = Masters.Opened("mnuUtiuserlevel", "frmUtiUserMenuRole")
+        Dim screen = opened.Screen
+        Try
+            Assert.Equal("CCMADMIN", CStr(Masters.Member(screen, "ctxtUserID").Text))
+            Masters.Click(screen, "Add")
+            Masters.Type(screen, "ctxtUserID", "UTIUSR27")
+            Masters.Type(screen, "ctxtUserName", "Meera")
+            Masters.Type(screen, "ctxtPassword", "Pass1234")
+            Masters.Type(screen, "ctxtReEnterPassword", "Pass1234")
+            CType(Masters.Member(screen, "leGroup"), DevExpress.XtraEditors.BaseEdit).EditValue = "ADMIN"
+            Dim saved = Masters.Click(screen, "Save")
+            Assert.True(saved.Any(Function(m) m.Contains("Saved Successfully")), String.Join("|", saved))
+            Dim user = Masters.Rows("select cusername, capproved, cgroupid from tblutiuser where cuserid = 'UTIUSR27'").Rows(0)
+            Assert.Equal({"Meera", "N", "ADMIN"}, user.ItemArray.Select(Function(v) CStr(v)))
+            Assert.Equal(1, Masters.Rows("select 1 from pg_roles where rolname = 'utiusr27'").Rows.Count)
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' User Group Approval lists the groups waiting for approval; the user ticks one and saves: the screen's file goes by
+    ''' FTP to the approval procedure and the group is approved.
+    ''' </summary>
+    <Fact>
+    Public Sub GroupApprovalApprovesTheTickedGroup()
+        Using New AdminUtilitiesTests.FtpReceiver()
+            Dim menu = Masters.LoggedInMenu()
+            LoginTests.Answering(Sub() menu.Dispose())
+            Dim execute = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+            execute.Invoke(Nothing, {"insert into tblutigroup (cgroupid, cgroupname, capproved) values ('GRP27', 'TELLERS', 'N')"})
+            Dim opened = Masters.Opened("mnuutiGroupVerify", "frmutiusergroupverify")
+            Dim screen = opened.Screen
+            Try
+                Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Masters.Member(screen, "grvwClient")
+                view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "CUSERGROUPID")) = "GRP27"), "NSELECTED", 1D)
+                Dim saved = Masters.Click(screen, "Save")
+                Assert.True(saved.Any(Function(m) m.Contains("Updated Successfully")), String.Join("|", saved))
+                Assert.Equal("Y", CStr(Masters.Rows("select capproved from tblutigroup where cgroupid = 'GRP27'").Rows(0)(0)))
+            Finally
+                Masters.Leave(opened)
+                execute.Invoke(Nothing, {"delete from tblutigroup where cgroupid = 'GRP27'"})
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' User Profile Setting opens from its menu item with the profile's inputs, the expected values offered in its combo
+    ''' boxes; closing it gives its menu item back.
+    ''' </summary>
+    <Fact>
+    Public Sub UserProfileSettingOpensAndClosingGivesItsItemBack()
+        Dim opened = Masters.Opened("mnuUtiuserprofile", "FrmOracleProfile")
+        Try
+            Assert.False(opened.Button.Enabled)
+            Dim lifetime = CType(opened.Screen.Controls.Find("cboeditPwdLifetime", True).Single(), DevExpress.XtraEditors.ComboBoxEdit)
+            Assert.Equal({"DEFAULT", "UNLIMITED"}, lifetime.Properties.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+            LoginTests.Answering(Sub() opened.Screen.Close())
+            Assert.True(opened.Button.Enabled)
         Finally
             Masters.Leave(opened)
         End Try
