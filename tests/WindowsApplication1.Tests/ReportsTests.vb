@@ -93,9 +93,9 @@ Public Class ReportsTests
             CType(Member(screen, "leSortOrder"), DevExpress.XtraEditors.LookUpEdit).EditValue = "TBLLDCLDETAILS.CBRANCHCODE"
             Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Refresh")))
             Dim details = CType(Member(screen, "GrVwAllDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
-            Assert.Equal(2, details.RowCount)
-            Assert.Equal("C0002", details.GetRowCellValue(0, "Client Code"))
-            Assert.Equal("BR01", details.GetRowCellValue(0, "Branch Code"))
+            ' Other groups seed clients too: the report's row of C0002 shows its branch.
+            Dim c0002 = Enumerable.Range(0, details.RowCount).Single(Function(r) CStr(details.GetRowCellValue(r, "Client Code")) = "C0002")
+            Assert.Equal("BR01", details.GetRowCellValue(c0002, "Branch Code"))
             ' Ok prints the rows through the client master report (RptComClmast) and shows its preview.
             Dim printed = ShownRows(Sub() Toolbar(screen, "Ok"))
             Assert.Contains(printed, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI") AndAlso l.Contains("BR01"))
