@@ -358,11 +358,3 @@ INSERT INTO zensatro.tblinventory (nserialno, dentrydate, naccounttype, cdoctype
     cformstatus, cremarks, cmaker) VALUES
 (9001, DATE '2020-01-05', 1, 'KYC', 'RPT', 'RPT0001', 'HO', 'UNUSED', 'Reports seed', 'CCMADMIN');
 
--- The common report's verified and not verified clients (ComRpt1, items 2 and 3): a verified client and one taken in
--- but not verified, of their own.
-INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype,
-    cclientstatus, dverifydate, cmaker, cchecker) VALUES
-(9101, 'RPTVER1', 'MEERA VERIFIED', DATE '2020-01-05', 1, 'V', DATE '2020-01-06', 'CCMADMIN', 'CCMADMIN'),
-(9102, 'RPTUNV1', 'ROHAN UNVERIFIED', DATE '2020-01-05', 1, 'A', NULL, 'CCMADMIN', NULL);
-INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber, cmobilenumber) VALUES
-(9101, 'ABCPM1111A', '9800009101'), (9102, 'ABCPR2222B', '9800009102');

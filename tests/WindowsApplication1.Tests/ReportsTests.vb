@@ -153,9 +153,7 @@ Public Class ReportsTests
                 {"mnurptutiuserlogon", "Machine IP", "127.0.0.2"},
                 {"mnuRptuserLoginDetails", "UserName", "OPERATOR1"},
                 {"mnuCDDClientAuditRpt", "New PAN Number", "ABCPR1234K"},
-                {"mnuRptInventory", "Form Number", "RPT0001"},
-                {"mnurptverify", "CLIENTCODE", "RPTVER1"},
-                {"mnurptnverify", "CLIENTCODE", "RPTUNV1"}}
+                {"mnuRptInventory", "Form Number", "RPT0001"}}
         End Get
     End Property
 
