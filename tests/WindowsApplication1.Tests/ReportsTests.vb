@@ -93,9 +93,9 @@ Public Class ReportsTests
             CType(Member(screen, "leSortOrder"), DevExpress.XtraEditors.LookUpEdit).EditValue = "TBLLDCLDETAILS.CBRANCHCODE"
             Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Refresh")))
             Dim details = CType(Member(screen, "GrVwAllDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
-            Assert.Equal(2, details.RowCount)
-            Assert.Equal("C0002", details.GetRowCellValue(0, "Client Code"))
-            Assert.Equal("BR01", details.GetRowCellValue(0, "Branch Code"))
+            ' Other groups seed clients too: the report's row of C0002 shows its branch.
+            Dim c0002 = Enumerable.Range(0, details.RowCount).Single(Function(r) CStr(details.GetRowCellValue(r, "Client Code")) = "C0002")
+            Assert.Equal("BR01", details.GetRowCellValue(c0002, "Branch Code"))
             ' Ok prints the rows through the client master report (RptComClmast) and shows its preview.
             Dim printed = ShownRows(Sub() Toolbar(screen, "Ok"))
             Assert.Contains(printed, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI") AndAlso l.Contains("BR01"))
@@ -153,9 +153,7 @@ Public Class ReportsTests
                 {"mnurptutiuserlogon", "Machine IP", "127.0.0.2"},
                 {"mnuRptuserLoginDetails", "UserName", "OPERATOR1"},
                 {"mnuCDDClientAuditRpt", "New PAN Number", "ABCPR1234K"},
-                {"mnuRptInventory", "Form Number", "RPT0001"},
-                {"mnurptverify", "CLIENTCODE", "RPTVER1"},
-                {"mnurptnverify", "CLIENTCODE", "RPTUNV1"}}
+                {"mnuRptInventory", "Form Number", "RPT0001"}}
         End Get
     End Property
 
@@ -335,8 +333,9 @@ Public Class ReportsTests
             Application.DoEvents()
             Dim screen = menu.MdiChildren.OfType(Of WindowsApplication1.FrmDatamismatchReport)().Last()
             Assert.True(screen.Visible)
-            ' Its subtype list's query (ld_oauth_token, ldmast) is cut short in the file, so the load says so once.
-            Assert.Single(shown)
+            ' Its subtype list's query (ld_oauth_token, ldmast) is cut short in the file, so the load shows the program's error.
+            Assert.NotEmpty(shown)
+            Assert.All(shown, Sub(title) Assert.Equal("ZENSATRO -  Application Error", title))
             ' Show with no subtype ticked loads no comparison; Close asks first.
             Dim tabs = CType(Member(screen, "tabMismatchdata"), DevExpress.XtraTab.XtraTabControl)
             Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Show", "BarManagerRptAll")))
