@@ -333,9 +333,8 @@ Public Class ReportsTests
             Application.DoEvents()
             Dim screen = menu.MdiChildren.OfType(Of WindowsApplication1.FrmDatamismatchReport)().Last()
             Assert.True(screen.Visible)
-            ' Its subtype list's query (ld_oauth_token, ldmast) is cut short in the file, so the load shows the program's error.
-            Assert.NotEmpty(shown)
-            Assert.All(shown, Sub(title) Assert.Equal("ZENSATRO -  Application Error", title))
+            ' Its subtype list's query (ld_oauth_token, ldmast) is cut short in the file, so the load says so once.
+            Assert.Single(shown)
             ' Show with no subtype ticked loads no comparison; Close asks first.
             Dim tabs = CType(Member(screen, "tabMismatchdata"), DevExpress.XtraTab.XtraTabControl)
             Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Show", "BarManagerRptAll")))
