@@ -499,6 +499,46 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
+    ''' <summary>Application Errors lists the errors not yet e-mailed and e-mails them (the Outlook stand-in puts the
+    ''' mail into the program's Outbox) to the recipient an earlier send stored, then marks them e-mailed.</summary>
+    <Fact>
+    Public Sub ErrorLogListsTheErrorsNotYetMailedAndMailsThem()
+        Dim execute = Sub(sql As String) GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {sql})
+        Dim outbox = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Outbox")
+        If Directory.Exists(outbox) Then Directory.Delete(outbox, True)
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            execute("DELETE FROM tblerrors")
+            execute("INSERT INTO tblerrors (cemailid, cemailtext) VALUES ('support@ccm.example.com', 'Errors of today')")
+            execute("INSERT INTO tblccmerrors (dtrandate, coption, cerrormessage, cloginuser, cisemailed) VALUES (now(), 'H21 error log', 'H21 failure', 'CCMADMIN', 'N')")
+            Dim screen = Open(Of WindowsApplication1.frmErrorLog)(menu, "mnuErrorLog")
+            Dim listed = Function() CType(CType(Member(screen, "grConErrorLog"), DevExpress.XtraGrid.GridControl).DataSource, DataView)
+            Assert.Contains("H21 failure", listed().Table.Rows.Cast(Of DataRow).Select(Function(r) r("Description").ToString()))
+            Assert.Equal("support@ccm.example.com", CType(Member(screen, "ctxtRecepient"), Control).Text)
+            ' The send runs on a thread that hands it to the window: the test waits for its answer, at most a minute.
+            Dim shown = AnsweringYes(Sub()
+                                         CType(Member(screen, "cmdemail"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                                         Dim until = Now.AddMinutes(1)
+                                         Do While screen.mThreadEmail IsNot Nothing AndAlso Now < until
+                                             Application.DoEvents()
+                                             Threading.Thread.Sleep(50)
+                                         Loop
+                                     End Sub)
+            Assert.Equal({"Confirm To Send Email", "Emails Sent Successfully "}, shown)
+            Dim mail = File.ReadAllText(Directory.GetFiles(outbox, "*.eml").Single())
+            Assert.Contains("support@ccm.example.com", mail)
+            Assert.Contains("ZENSATRO - Error Report", mail)
+            ' Sent errors are listed no more.
+            LoginTests.Answering(Sub() CType(Member(screen, "CmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+            Assert.True(listed() Is Nothing OrElse Not listed().Table.Rows.Cast(Of DataRow).Any(Function(r) r("Description").ToString() = "H21 failure"))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ExitIsRefusedWhileAScreenIsOpen()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
