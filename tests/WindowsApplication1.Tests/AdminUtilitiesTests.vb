@@ -457,7 +457,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub DailyEmailDetailsOpensAndSaysWhenNoStaffIsRegistered()
+    Public Sub DailyEmailDetailsSaysWhenNoStaffIsRegisteredAndNoEmailIsSetUp()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim shown As New List(Of String)
@@ -465,6 +465,9 @@ Public Class AdminUtilitiesTests
             shown = AnsweringYes(Sub() screen = Open(Of WindowsApplication1.FrmEmailSending)(menu, "mnuDailyEmailDetails"))
             Assert.True(screen.Visible, String.Join(" | ", shown))
             Assert.Contains(shown, Function(s) s.StartsWith("No Staff Registered in "))
+            ' Email asks for the e-mail settings of the report chosen (a request of the hidden string table): none.
+            Dim mailed = AnsweringYes(Sub() CType(Member(screen, "btnEmail"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+            Assert.StartsWith("Email Configuration Setup Pending in ", mailed.Single())
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
