@@ -596,11 +596,14 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub PledgeePreferenceIsAddedListedRefusedAgainAndDeleted()
+    ''' <summary>The CDSL and the NSDL item (their DPs' company rows over their links) add, list, refuse again and delete.</summary>
+    <Theory>
+    <InlineData("mnucdslpledgeemaster")>
+    <InlineData("mnunsdlpledgeemaster")>
+    Public Sub PledgeePreferenceIsAddedListedRefusedAgainAndDeleted(item As String)
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
-            Dim screen = Open(Of WindowsApplication1.frmPledgePreference)(menu, "mnucdslpledgeemaster")
+            Dim screen = Open(Of WindowsApplication1.frmPledgePreference)(menu, item)
             Dim fill = Sub()
                            LoginTests.Answering(Sub() Toolbar(screen, "Add"))
                            Dim firm = CType(Member(screen, "ccboFirmnumber"), DevExpress.XtraEditors.CheckedComboBoxEdit)
