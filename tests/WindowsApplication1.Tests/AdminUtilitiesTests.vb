@@ -356,6 +356,45 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
+    ''' <summary>Create User adds a user, finds it again by Browse, changes its e-mail (Edit, Save), lists it in Excel and
+    ''' deletes it.</summary>
+    <Fact>
+    Public Sub UserIsAddedFoundModifiedExportedAndDeleted()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
+                Dim email = CType(Member(user, "ctxtuseremail"), Control)
+                LoginTests.Answering(Sub() Toolbar(user, "Add"))
+                CType(Member(user, "ctxtUserName"), Control).Text = "H21EDIT"
+                CType(Member(user, "ctxtPassword"), Control).Text = "Pass1234"
+                CType(Member(user, "ctxtReEnterPassword"), Control).Text = "Pass1234"
+                email.Text = "h21edit@ccm.example.com"
+                Assert.Contains("User H21EDIT Saved Successfully", AnsweringYes(Sub() Toolbar(user, "Save")))
+                ' Opened anew, the screen finds the user by Browse.
+                user.Dispose()
+                CType(Member(menu, "mnUser"), DevExpress.XtraBars.BarItem).Enabled = True
+                user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
+                email = CType(Member(user, "ctxtuseremail"), Control)
+                Assert.NotEqual("h21edit@ccm.example.com", email.Text)
+                OtherMastersTests.Doing(Sub() Toolbar(user, "Browse"), pick:="H21EDIT")
+                Assert.Equal("h21edit@ccm.example.com", email.Text)
+                LoginTests.Answering(Sub() Toolbar(user, "Edit"))
+                email.Text = "h21edit@ccm.example.org"
+                Assert.Contains("User H21EDIT Saved Successfully", AnsweringYes(Sub() Toolbar(user, "Save")))
+                Assert.Equal("h21edit@ccm.example.org", email.Text)
+                Assert.Contains("h21edit@ccm.example.org", OtherMastersTests.Doing(Sub() Toolbar(user, "Excel")))
+                Assert.Equal({"Do You Want To Delete User H21EDIT", "User H21EDIT Deleted Successfully"}, AnsweringYes(Sub() Toolbar(user, "Delete")))
+                Assert.DoesNotContain("H21EDIT", CType(Member(user, "moDataTable"), DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub UserWithoutANameIsRefusedWithTheScreensMessage()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
