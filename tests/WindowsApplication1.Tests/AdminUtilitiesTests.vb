@@ -323,12 +323,12 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
-    ''' <summary>The e-mail domain screen adds, refuses again and deletes a domain, after an HO login and after a Branch
+    ''' <summary>The e-mail domain screen adds, finds by Browse, exports, refuses again and deletes a domain, after an HO login and after a Branch
     ''' login, whose data calls go through the service's host.</summary>
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
-    Public Sub DomainNameIsAddedFoundAgainAndDeleted(branch As Boolean)
+    Public Sub DomainNameIsAddedFoundAgainExportedAndDeleted(branch As Boolean)
         Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
         Dim menu As WindowsApplication1.frmMenu = Nothing
         Try
@@ -338,6 +338,12 @@ Public Class AdminUtilitiesTests
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
             box.Text = "h21.example.com"
             Assert.Contains("Records Inserted Successfully", AnsweringYes(Sub() Toolbar(domain, "Save")))
+            ' Browse shows another domain, then finds the new one again; Excel lists it.
+            For Each name In {"mail.example.org", "h21.example.com"}
+                OtherMastersTests.Doing(Sub() Toolbar(domain, "Browse"), pick:=name)
+                Assert.Equal(name, box.Text)
+            Next
+            Assert.Contains("h21.example.com", OtherMastersTests.Doing(Sub() Toolbar(domain, "Excel")))
             ' The same name again is refused.
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
             box.Text = "h21.example.com"
