@@ -196,6 +196,18 @@ Public Class frmSSLDummydisable
 
 #End Region
 
+    ''' <summary>
+    ''' The toolbar's Excel, whose event no version handled: the fields listed, as the grid shows them, in the
+    ''' spreadsheet window.
+    ''' </summary>
+    Private Sub frmSSLDummydisable_frmExcel() Handles Me.frmExcel
+        Try
+            FrmSpreadSheet.ShowDocument(grvwColumns, Me, True, Nothing, Nothing, False, False, False)
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
 #Region "Event on tool bar button click"
     ''' <summary>
     ''' Option Compare Text makes these name comparisons case-insensitive.

@@ -641,11 +641,11 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
-    ''' <summary>The CDSL and the NSDL item (their DPs' company rows over their links) add, list, refuse again and delete.</summary>
+    ''' <summary>The CDSL and the NSDL item (their DPs' company rows over their links) add, list, export, refuse again and delete.</summary>
     <Theory>
     <InlineData("mnucdslpledgeemaster")>
     <InlineData("mnunsdlpledgeemaster")>
-    Public Sub PledgeePreferenceIsAddedListedRefusedAgainAndDeleted(item As String)
+    Public Sub PledgeePreferenceIsAddedListedExportedRefusedAgainAndDeleted(item As String)
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim screen = Open(Of WindowsApplication1.frmPledgePreference)(menu, item)
@@ -662,6 +662,7 @@ Public Class AdminUtilitiesTests
             Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
             Dim listed = CType(CType(Member(screen, "grconPledgeDetails"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
             Assert.Equal("H21 PLEDGEE", listed.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BO ID")) = "1234567800000001")("BO Name"))
+            Assert.Contains("H21 PLEDGEE", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
             fill()
             Assert.Contains("BO ID 1234567800000001 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
             ' Save again, its question closed unanswered (Cancel), gives up the add and shows the saved account.
@@ -677,7 +678,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub SmsProviderIsAddedListedChangedAndDeleted()
+    Public Sub SmsProviderIsAddedListedFoundChangedAndDeleted()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim screen = Open(Of WindowsApplication1.frmSMSSetting)(menu, "mnuSMSSetting")
@@ -690,6 +691,11 @@ Public Class AdminUtilitiesTests
                 Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
             Next
             Assert.Equal({"http://127.0.0.1/sms1", "http://127.0.0.1/sms2"}, listed().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ProviderLink"))).ToArray())
+            ' Browse shows the first, then the second again.
+            For Each row In listed().Rows.Cast(Of DataRow).ToList()
+                OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:=CStr(row("Provider ID")))
+                Assert.Equal(row("ProviderLink"), link.Text)
+            Next
             ' The second, shown after its save, is changed, then deleted.
             LoginTests.Answering(Sub() Toolbar(screen, "Edit"))
             link.Text = "http://127.0.0.1/sms3"
@@ -800,7 +806,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub SetDummyFieldsDisablesAFieldAndShowsItDisabledAgain()
+    Public Sub SetDummyFieldsDisablesAFieldShowsItDisabledAgainAndExportsIt()
         Using ftp As New FtpReceiver()
             Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
             Try
@@ -811,6 +817,7 @@ Public Class AdminUtilitiesTests
                 Assert.Contains("Dummy Fields Updated Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
                 LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
                 Assert.Equal("Y", fields().Select("CCONTROLCAPTION = 'Dealer Code'").Single()("CDUMMYFIELD"))
+                Assert.Contains("Dealer Code", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
             Finally
                 For Each f In menu.MdiChildren
                     f.Dispose()
