@@ -203,6 +203,12 @@ LANGUAGE plpgsql AS $$
 DECLARE lcdp text; lnfirm numeric;
 BEGIN
   IF trim(coalesce(icboid, '')) = '' THEN oresult := '98ERR: BO ID cannot be blank'; RETURN; END IF;
+  -- Edit locks the firm box: a change that names no firm keeps the account's firms.
+  IF upper(icuact) = 'U' AND trim(replace(coalesce(icfirmnumber, ''), ',', '')) = '' THEN
+    UPDATE zensatro.tblpledgeepreference SET cpledgeeboname = trim(icboname), npreference = inpreference
+    WHERE cpledgeeboid = trim(icboid);
+    oresult := '99Record Saved Successfully'; RETURN;
+  END IF;
   IF upper(icuact) IN ('U', 'D') THEN
     DELETE FROM zensatro.tblpledgeepreference WHERE cpledgeeboid = trim(icboid);
     IF upper(icuact) = 'D' THEN oresult := '99Record Deleted Successfully'; RETURN; END IF;

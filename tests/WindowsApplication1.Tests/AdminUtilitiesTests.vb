@@ -641,11 +641,11 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
-    ''' <summary>The CDSL and the NSDL item (their DPs' company rows over their links) add, list, export, refuse again and delete.</summary>
+    ''' <summary>The CDSL and the NSDL item (their DPs' company rows over their links) add, list, export, refuse again, modify, find and delete.</summary>
     <Theory>
     <InlineData("mnucdslpledgeemaster")>
     <InlineData("mnunsdlpledgeemaster")>
-    Public Sub PledgeePreferenceIsAddedListedExportedRefusedAgainAndDeleted(item As String)
+    Public Sub PledgeePreferenceIsAddedListedExportedRefusedAgainModifiedFoundAndDeleted(item As String)
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim screen = Open(Of WindowsApplication1.frmPledgePreference)(menu, item)
@@ -667,7 +667,15 @@ Public Class AdminUtilitiesTests
             Assert.Contains("BO ID 1234567800000001 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
             ' Save again, its question closed unanswered (Cancel), gives up the add and shows the saved account.
             LoginTests.Answering(Sub() Toolbar(screen, "Save"))
-            CType(Member(screen, "ctxtBOID"), Control).Text = "1234567800000001"
+            ' Edit changes its preference; Browse finds it with the new one.
+            Dim preference = CType(Member(screen, "ntxtPreference"), Control)
+            LoginTests.Answering(Sub() Toolbar(screen, "Edit"))
+            preference.Text = "2"
+            Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            preference.Text = ""
+            listed = CType(CType(Member(screen, "grconPledgeDetails"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:=CStr(listed.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BO ID")) = "1234567800000001")("DP ID")))
+            Assert.Equal({"1234567800000001", "2"}, {CType(Member(screen, "ctxtBOID"), Control).Text, preference.Text})
             Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Toolbar(screen, "Delete")))
         Finally
             For Each f In menu.MdiChildren
