@@ -742,7 +742,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub FormInventoryTakesInABatchOfFormsRefusesThemAgainAndDeletesIt()
+    Public Sub FormInventoryTakesInABatchChangesFindsAndExportsItRefusesItAgainAndDeletesIt()
         Using ftp As New FtpReceiver()
             Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
             Try
@@ -762,6 +762,17 @@ Public Class AdminUtilitiesTests
                 Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
                 Assert.Contains("INWARD.csv", ftp.Received)
                 Assert.Equal({"A101", "A102", "A103"}, forms().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("FORMNO"))).ToArray())
+                ' Edit: A102 ticked Destroy, with a remark; Browse finds the batch so changed; Excel lists the batches.
+                Dim serial = CStr(forms().Rows(0)("NSERIALNO"))
+                LoginTests.Answering(Sub() Toolbar(screen, "Edit"))
+                Dim torn = forms().Select("FORMNO = 'A102'").Single()
+                torn("DEL") = 1
+                torn("CREMARKS") = "H21 torn"
+                Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+                OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:=serial)
+                torn = forms().Select("FORMNO = 'A102'").Single()
+                Assert.Equal({"DESTROYED", "H21 torn"}, {CStr(torn("CSTATUS")), CStr(torn("CREMARKS"))})
+                Assert.Contains(serial, OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
                 fill()
                 Assert.Contains("Form A101 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
                 ' Save again, its question closed unanswered (Cancel), gives up the add and shows the saved batch.
