@@ -417,7 +417,7 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
     <Fact>
-    Public Sub RoleGivenInUserwiseRolesIsReadBackAsGranted()
+    Public Sub RoleGivenInUserwiseRolesIsFoundAgainByBrowseAsGranted()
         Using ftp As New FtpReceiver()
             Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
             Try
@@ -430,8 +430,11 @@ Public Class AdminUtilitiesTests
                 CType(Member(role, "mouserrole"), DataTable).Select("coperator = 'CCMADMIN'").Single()("NSELECTED") = 1
                 Assert.Contains("Roles Saved Successfully", AnsweringYes(Sub() Toolbar(role, "Save")))
                 Assert.Contains("UserRole.csv", ftp.Received)
-                pick.EditValue = Nothing
-                pick.EditValue = "SENDSMS"
+                ' Another role shown, Browse finds this one again, granted.
+                Dim description = pick.Text
+                pick.EditValue = "FTPTRANSFER"
+                OtherMastersTests.Doing(Sub() Toolbar(role, "Browse"), pick:=description)
+                Assert.Equal(description, pick.Text)
                 Assert.Equal(1, granted())
             Finally
                 For Each f In menu.MdiChildren
