@@ -158,6 +158,18 @@ Public Class frmAutosmsmailsetting
 Err_Renamed:
         CatchOperations(Err, Me)
     End Sub
+    ''' <summary>
+    ''' The toolbar's Excel, whose event no version handled: the SMS types listed, as the grid shows them, in the
+    ''' spreadsheet window.
+    ''' </summary>
+    Private Sub frmAutosmsmailsetting_frmExcel() Handles Me.frmExcel
+        Try
+            FrmSpreadSheet.ShowDocument(grvwSMSsetting, Me, True, Nothing, Nothing, False, False, False)
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
+
     Private Sub brMainmenu_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brMainMenu.ItemClick
         Try
             If e.Item.Name = "Save" Then

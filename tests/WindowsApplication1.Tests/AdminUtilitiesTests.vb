@@ -623,7 +623,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub ReleaseNotesListTheNotesOfTheVersionsAsked()
+    Public Sub ReleaseNotesListAndExportTheNotesOfTheVersionsAsked()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim notes = Open(Of WindowsApplication1.frmreleasenote)(menu, "mnuhelpupdates")
@@ -632,6 +632,7 @@ Public Class AdminUtilitiesTests
             LoginTests.Answering(Sub() Toolbar(notes, "Refresh"))
             Dim rows = CType(CType(Member(notes, "grConUpdates"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
             Assert.Equal({"Edit Watermark", "Create User"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Option"))))
+            Assert.Contains("Edit Watermark", OtherMastersTests.Doing(Sub() Toolbar(notes, "Excel")))
             CType(Member(notes, "ctxtversionnoTo"), Control).Text = ""
             LoginTests.Answering(Sub() Toolbar(notes, "Refresh"))
             rows = CType(CType(Member(notes, "grConUpdates"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
@@ -723,7 +724,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub AutoSmsSettingAsksForTheMessageOfATypeSentThenSavesIt()
+    Public Sub AutoSmsSettingAsksForTheMessageOfATypeSentThenSavesAndExportsIt()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim screen = Open(Of WindowsApplication1.frmAutosmsmailsetting)(menu, "mnuAutoSMSsetting")
@@ -736,6 +737,7 @@ Public Class AdminUtilitiesTests
             LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
             Dim saved = types().Select("nsmstype = 1").Single()
             Assert.Equal({"Y", "Welcome <CLIENTNAME>"}, {saved("CSENDSMS"), saved("CSMSMESSAGE")})
+            Assert.Contains("Welcome <CLIENTNAME>", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
@@ -1026,7 +1028,7 @@ Public Class AdminUtilitiesTests
     ''' <summary>Send SMS sends the default message to a client it lists, through the gateway of provider 5 (here a
     ''' small one on 127.0.0.1 that answers success), and logs the message with the gateway's answer.</summary>
     <Fact>
-    Public Sub SendSmsSendsToATickedClientThroughTheGatewayAndLogsIt()
+    Public Sub SendSmsSendsToATickedClientThroughTheGatewayLogsAndExportsIt()
         Dim execute = Sub(sql As String) GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {sql})
         Dim sent As New List(Of String)
         Using gateway As New HttpListener()
@@ -1064,6 +1066,7 @@ Public Class AdminUtilitiesTests
                 Assert.Equal({"9800000001 Your account is opened"}, sent)
                 Dim logged = table("grconViewLog").Select("[Client Code] = 'C0001'").Last()
                 Assert.Equal({"9800000001", "Message Sent Successfully"}, {logged("Mobile No"), logged("Returned Message")})
+                Assert.Contains("C0001", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
             Finally
                 For Each f In menu.MdiChildren
                     f.Dispose()
