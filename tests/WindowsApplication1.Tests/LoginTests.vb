@@ -4,6 +4,21 @@ Imports Xunit
 
 ' The tests open the program's windows; they run one at a time (Mono's WinForms is not made for windows on two threads).
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: TestFramework("WindowsApplication1.Tests.KeepingTheTestDomain", "WindowsApplication1.Tests")>
+
+''' <summary>
+''' xunit's own framework, but the tests' AppDomain is not unloaded after the run: unloading it finalizes the windows'
+''' fonts that are still held, in any order, and Mono's libgdiplus then freed one twice once all tests had passed (seen
+''' in CI), so the run was called aborted. Mono keeps a domain whose unload handler throws; the runner goes on and sends
+''' the results, and the test host is ended with the domain.
+''' </summary>
+Public Class KeepingTheTestDomain
+    Inherits Sdk.XunitTestFramework
+    Public Sub New(sink As Abstractions.IMessageSink)
+        MyBase.New(sink)
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Throw New CannotUnloadAppDomainException("kept until the test host ends")
+    End Sub
+End Class
 
 ' Drives the client's HO login through frmLogin's own code, as frmMenu's relogin does (OnLoginLoad, OnConnect,
 ' AfterConnectValidate), against the local database (db/start.sh) with the seeded user. Needs an X display.
