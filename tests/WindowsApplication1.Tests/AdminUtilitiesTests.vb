@@ -402,13 +402,18 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub UserWithoutANameIsRefusedWithTheScreensMessage()
+    Public Sub UserWithoutANameOrWithUnmatchedPasswordsIsRefusedWithTheScreensMessage()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
             LoginTests.Answering(Sub() Toolbar(user, "Add"))
             CType(Member(user, "ctxtUserName"), Control).Text = ""
             Assert.Equal({"User Name cannot be Empty "}, AnsweringYes(Sub() Toolbar(user, "Save")))
+            ' A new user's password typed twice differently is refused too.
+            CType(Member(user, "ctxtUserName"), Control).Text = "H21PASS"
+            CType(Member(user, "ctxtPassword"), Control).Text = "Pass1234"
+            CType(Member(user, "ctxtReEnterPassword"), Control).Text = "Pass4321"
+            Assert.Equal({"Password & Re-Enter Password does not Match "}, AnsweringYes(Sub() Toolbar(user, "Save")))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
