@@ -472,8 +472,10 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
+    ''' <summary>Set Menu Level asks for the operator, then sends its rights file; the rights rows its tree is built of come
+    ''' from no request in any file (README), so the file holds none.</summary>
     <Fact>
-    Public Sub SetMenuLevelAsksForTheOperatorThenSavesTheOperatorsRights()
+    Public Sub SetMenuLevelAsksForTheOperatorThenSendsItsRightsFile()
         Using ftp As New FtpReceiver()
             Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
             Try
