@@ -430,7 +430,7 @@ Partial Public Class FrmLdTradingMemberMaster
                 .pcBrowQuery = lcQuery
                 .mbmultivalue = True
                 .Location = New Point(100, 200)
-                .pcColWidth = "100,100,100,100,100,100"
+                .pcColWidth = "100,100,100,100,100"
                 .ShowDialog()
             End With
             ' Fields come back comma-separated in query column order, so index 0 is FirmNumber and

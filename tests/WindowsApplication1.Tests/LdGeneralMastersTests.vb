@@ -73,12 +73,24 @@ Public Class LdGeneralMastersTests
     End Sub
 
     ''' <summary>Runs the action and answers each message box it shows with the button named reply (OK where it has
-    ''' none), as the user does; gives each box's caption and text.</summary>
+    ''' none), as the user does, and a browse window by double-clicking the first row that holds reply; gives each
+    ''' window's caption and text.</summary>
     Private Shared Function Replying(reply As String, action As Action) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   If TypeOf f Is WindowsApplication1.FrmCommonBrowse Then
+                                       If Not f.Visible Then Continue For
+                                       Dim grid As DevExpress.XtraGrid.GridControl = f.Controls.Find("grconBrowse", True).Single()
+                                       Dim view = CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                                       Dim row = Enumerable.Range(0, view.RowCount).Where(Function(r) view.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Any(Function(c) CStr(view.GetRowCellValue(r, c)) = reply)).DefaultIfEmpty(-1).First()
+                                       shown.Add(f.Text)
+                                       If row < 0 Then f.Close() : Continue For
+                                       view.FocusedRowHandle = row
+                                       GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(grid.Controls.OfType(Of DataGridView)().Single(), {EventArgs.Empty})
+                                       Continue For
+                                   End If
                                    Dim text = f.GetType().GetField("msgbox_text", Any)?.GetValue(f)
                                    shown.Add(f.Text & ": " & CStr(text))
                                    Dim buttons = f.Controls.OfType(Of Button)().ToList()
@@ -156,14 +168,17 @@ Public Class LdGeneralMastersTests
             ' Escape leaves the add, as the user does.
             Replying("Yes", Sub() screen.GetType().GetMethod("frmLDDepositoryMaster_KeyDown", Any).Invoke(screen, {screen, New KeyEventArgs(Keys.Escape)}))
 
-            ' Find it again with the navigator's first button (it shows the participant and ticks its firms), then change it.
-            Navigate(screen, "|<")
+            ' Find it again through Browse (the user double-clicks its row), then change it.
+            Field(screen, "cCtxtDpName").Text = ""
+            Assert.Contains("Browse : Depository Participant Master", Click(screen, "Browse", "IN300999"))
             Assert.Equal("IN300999", Field(screen, "cTxtDpCode").Text)
+            Assert.Equal("Central Depository Participant", Field(screen, "cCtxtDpName").Text)
             Click(screen, "Edit", "OK")
             Field(screen, "cCtxtDpName").Text = "Renamed Participant"
             Assert.Contains("ZENSATRO -Depository Master: Record Updated Successfully", Click(screen, "Save", "Yes"))
+            ' Browse shows the participant of the firm of its row: the change is that firm's.
             grid = Rows(Field(screen, "grConDepository"))
-            Assert.Equal(2, grid.Select("[DP Code] = 'IN300999' AND [Depository Name] = 'Renamed Participant'").Length)
+            Assert.Equal(1, grid.Select("[DP Code] = 'IN300999' AND [Depository Name] = 'Renamed Participant'").Length)
 
             ' Delete it from the firm shown.
             Navigate(screen, "|<")
@@ -189,6 +204,10 @@ Public Class LdGeneralMastersTests
             Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmLdTradingMemberMaster")
             ' It opens on the seeded trading member.
             Assert.Equal("TMC00", Field(screen, "cTxtTMClientCode").Text)
+            ' Browse finds it again (the user double-clicks its row).
+            Field(screen, "cTxtTradingMember").Text = ""
+            Assert.Contains("Browse : Trading Member Master", Click(screen, "Browse", "TMC00"))
+            Assert.Equal("TM00", Field(screen, "cTxtTradingMember").Text)
 
             Click(screen, "Add", "OK")
             Field(screen, "ChkCmbFirm").EditValue = "1"
