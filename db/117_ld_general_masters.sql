@@ -223,3 +223,52 @@ BEGIN
     oresult := 'ORA-20001: Unknown action ' || coalesce(icuact, '');
   END IF;
 END $$;
+
+-- Exchange master (FrmLdExchangeCreation): an exchange's settings in each firm; the screen's check for a code that
+-- exists reads its CODE column. Its save hands sp_ldexchangecreation the "NAME=value" fields in the screen's order,
+-- the action as CCATEGORY ("I" add, "U" change, "D" delete for the listed firms).
+CREATE TABLE ldbo.tblexchangecreation (
+  firmnumber varchar(10), code varchar(10), cexchangename varchar(60), coperationtype varchar(10), cdownloadcode varchar(20),
+  cwapoption varchar(10), csegmentpermitted varchar(20), norderpreference numeric, nmarginpreference numeric,
+  cftexchangecode varchar(20), cftapiexchangecode varchar(20), ccccmcode varchar(10), cmembershipcode varchar(20),
+  cclearingcode varchar(20), PRIMARY KEY (firmnumber, code));
+GRANT ALL ON ldbo.tblexchangecreation TO dba;
+
+CREATE PROCEDURE zensatro.sp_ldexchangecreation(OUT oresult varchar, IN icuseraction varchar, IN icfirmnumber varchar,
+  IN icfirmcode varchar, IN icode varchar, IN icexchangename varchar, IN icoperationtype varchar, IN icdownloadcode varchar,
+  IN icwapoption varchar, IN icsegmentpermitted varchar, IN inorderpreference varchar, IN inmarginpreference varchar,
+  IN icftexchangecode varchar, IN iccategory varchar, IN icftapiexchangecode varchar, IN icccccmcode varchar,
+  IN icmembershipcode varchar, IN icclearingcode varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms varchar[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '');
+  n integer;
+BEGIN
+  IF cardinality(firms) = 0 THEN oresult := '98 Select a firm.'; RETURN; END IF;
+  IF iccategory = 'I' THEN
+    IF EXISTS (SELECT 1 FROM ldbo.tblexchangecreation WHERE code = icode AND firmnumber = ANY (firms)) THEN
+      oresult := '98 Exchange Code ' || icode || ' already exists for the firm.'; RETURN;
+    END IF;
+    INSERT INTO ldbo.tblexchangecreation
+      SELECT f, icode, icexchangename, icoperationtype, icdownloadcode, icwapoption, icsegmentpermitted,
+             nullif(trim(inorderpreference), '')::numeric, nullif(trim(inmarginpreference), '')::numeric, icftexchangecode,
+             icftapiexchangecode, icccccmcode, icmembershipcode, icclearingcode
+      FROM unnest(firms) f;
+    oresult := '99~Saved Successfully.';
+  ELSIF iccategory = 'U' THEN
+    UPDATE ldbo.tblexchangecreation SET cexchangename = icexchangename, coperationtype = icoperationtype,
+      cdownloadcode = icdownloadcode, cwapoption = icwapoption, csegmentpermitted = icsegmentpermitted,
+      norderpreference = nullif(trim(inorderpreference), '')::numeric, nmarginpreference = nullif(trim(inmarginpreference), '')::numeric,
+      cftexchangecode = icftexchangecode, cftapiexchangecode = icftapiexchangecode, ccccmcode = icccccmcode,
+      cmembershipcode = icmembershipcode, cclearingcode = icclearingcode
+    WHERE code = icode AND firmnumber = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN '98 No such exchange for the selected firms.' ELSE '99~Updated Successfully.' END;
+  ELSIF iccategory = 'D' THEN
+    DELETE FROM ldbo.tblexchangecreation WHERE code = icode AND firmnumber = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN '98 No such exchange for the selected firms.' ELSE '99~Deleted Successfully.' END;
+  ELSE
+    oresult := '98 Unknown action ' || coalesce(iccategory, '');
+  END IF;
+END $$;

@@ -654,8 +654,9 @@ Partial Public Class FrmLdExchangeCreation
     Private Const gcFillDisp As String = "CODE"
     Private Const gCrInst As String = ""
     Private Const gcRLPFra As String = " "
+    ' The save's reply: "99" (this program's procedures' success code), "~", its message.
     Private Const gcFiller As String = "~"
-    Private Const L_GetVersion_Str As String = "00"
+    Private Const L_GetVersion_Str As String = "99"
     Private Const mCtblLDHoliday As String = "ldbo.tblexchangecreation"
     Private moFormInstrumentCSV As clsFormInstrumentCSV
     Private ReadOnly Property frmMasterScreen As frmMenu

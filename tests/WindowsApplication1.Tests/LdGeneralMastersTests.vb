@@ -437,4 +437,59 @@ Public Class LdGeneralMastersTests
             End Try
         End Using
     End Sub
+    ''' <summary>The first value the query gives, as the program reads its tables (LdBrokerageTests.Scalar).</summary>
+    Private Shared Function Scalar(sql As String) As Object
+        Return GetType(LdBrokerageTests).GetMethod("Scalar", Any).Invoke(Nothing, {sql})
+    End Function
+
+    ''' <summary>The screen's tips, as the user reads them beside its boxes.</summary>
+    Private Shared Function Tips(screen As Form) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim tooltip As DevExpress.Utils.ToolTipController = screen.GetType().GetField("moCcmTooltip", Any).GetValue(screen)
+        AddHandler tooltip.BeforeShow, Sub(s, e) shown.Add(e.ToolTip.Trim())
+        Return shown
+    End Function
+
+    ' The exchange master saves an exchange for the firms chosen through sp_ldexchangecreation; its records come from
+    ' the hidden string table (README), so its own check for a code that exists is where the user meets it again.
+    <Fact>
+    Public Sub ExchangeMasterSavesAnExchangeForItsFirms()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuexchangecreation", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmLdExchangeCreation")
+            Dim shownTips = Tips(screen)
+            Dim fill = Sub()
+                           Click(screen, "Add", "OK")
+                           Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+                           Field(screen, "ctxtExchangeCode").Text = "NCX"
+                           Field(screen, "CtxtExchangeName").Text = "New Commodity Exchange"
+                           Field(screen, "leOperationType").EditValue = "N"
+                           Field(screen, "leCCCMCode").EditValue = "NSE"
+                           Field(screen, "cboDownloadCode").Text = "NCX1"
+                           Field(screen, "ctxtWapOption").Text = "Y"
+                           Field(screen, "ntxtOrderPreference").Text = "1"
+                       End Sub
+            fill()
+            Field(screen, "CtxtExchangeName").Text = ""
+            Click(screen, "Save", "Yes")
+            Assert.Contains("Enter the exchange name.", shownTips)
+            fill()
+            Assert.Contains("ZENSATRO - Exchange Creation: Saved Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Equal(2L, CLng(Scalar("select count(*) from ldbo.tblexchangecreation where code = 'NCX' and cexchangename = 'New Commodity Exchange'")))
+            ' The same code again: the screen's check finds it before the save.
+            fill()
+            Assert.DoesNotContain("ZENSATRO - Exchange Creation: Saved Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Contains("CEXCHANGENAME code already exists.", shownTips)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
 End Class
