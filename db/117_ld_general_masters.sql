@@ -272,3 +272,11 @@ BEGIN
     oresult := '98 Unknown action ' || coalesce(iccategory, '');
   END IF;
 END $$;
+
+-- Sub-group master (frmLdSubgroupmaster): its check for a code that exists reads the sub-groups here. Its branches
+-- and interest accounts come from the hidden string table, so its save (SP_LDSUBGROUPMASTER) stops before the call.
+CREATE TABLE ldbo.tblsubgroupmaster (
+  cfirmnumber varchar(10), csubgroupcode varchar(10), csubgroupname varchar(60), cbranchcode varchar(10),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100), ccity varchar(30), npincode numeric(6),
+  cstate varchar(30), ccountry varchar(30), cinterestac varchar(20));
+GRANT ALL ON ldbo.tblsubgroupmaster TO dba;

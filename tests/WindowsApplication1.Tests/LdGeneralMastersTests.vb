@@ -492,4 +492,33 @@ Public Class LdGeneralMastersTests
             item.Enabled = True
         End Try
     End Sub
+    ' The sub-group master and the book type setup check their fields before the save; the branches of the one and
+    ' the exchanges of the other come from the hidden string table (README), so the save stops on that check.
+    <Theory>
+    <InlineData("mnuldsubgrpmaster", "frmLdSubgroupmaster", "ctxtSubGrpCode", "CtxtSubGrpName", "No Branch Exists.")>
+    <InlineData("mnubooktypesetup", "FrmLdBookTypeSetup", "ctxtDematBookType", "ctxtCDSLBookType", "Exchange Name Can Not be Empty")>
+    Public Sub SaveStopsOnTheListTheHiddenStringsFill(menuItem As String, screenName As String, code As String, name As String, tip As String)
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(menuItem, Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName)
+            Dim shownTips = Tips(screen)
+            Click(screen, "Add", "OK")
+            Field(screen, "chkCboEditFirmNo").EditValue = "1"
+            Field(screen, code).Text = "SG01"
+            Field(screen, name).Text = "Sub Group One"
+            Dim shown = Click(screen, "Save", "Yes")
+            Assert.Equal(tip, shownTips.Last())
+            Assert.Single(shown)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
 End Class
