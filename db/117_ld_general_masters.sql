@@ -280,3 +280,46 @@ CREATE TABLE ldbo.tblsubgroupmaster (
   caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100), ccity varchar(30), npincode numeric(6),
   cstate varchar(30), ccountry varchar(30), cinterestac varchar(20));
 GRANT ALL ON ldbo.tblsubgroupmaster TO dba;
+
+-- Account group master (frmLDAccGroupMaster, another program's screen): its groups in each firm (acprcode, the firm
+-- as ldprdmast names it), with their level (seperator: 1 top, 2 second, 0 none) and the group above them; the
+-- screen's check for a code that exists reads them as Accountgroup(Code), its navigator the groups' map, and its
+-- level look-ups clear the L&D client's group (LDMASTER), as their given SQL reads.
+CREATE TABLE zensatro.ldmthic_accgroupmast (
+  acprcode varchar(10), accgroupcode varchar(20), description varchar(100), active varchar(1) DEFAULT 'Y',
+  seperator varchar(1), seperatorval varchar(20), PRIMARY KEY (acprcode, accgroupcode));
+CREATE VIEW zensatro.accountgroup AS
+  SELECT accgroupcode AS code, description, seperator, seperatorval, acprcode AS plant_firmnos FROM zensatro.ldmthic_accgroupmast;
+CREATE TABLE zensatro.ldmthic_accgroupmap (scrorg_code varchar(20), scrfullname varchar(100), sda_id varchar(20));
+CREATE TABLE zensatro.ldmaster (accgroupcode varchar(20));
+GRANT ALL ON zensatro.ldmthic_accgroupmast, zensatro.accountgroup, zensatro.ldmthic_accgroupmap, zensatro.ldmaster TO dba;
+
+-- The other program's save: the master's key, then its fields; for the account groups ('acsegcode'): the firms
+-- ("~"-joined), the group's code, its description, the group above it, its level and the action (I add, U change the
+-- description, D delete). It replies "OK|message" or "Error: reason.".
+CREATE PROCEDURE zensatro.msp_insertwithactualvalue(OUT oresult varchar, IN ikey varchar, IN ifirms varchar, IN icode varchar,
+  IN idescription varchar, IN iupper varchar, IN ilevel varchar, IN iaction varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms varchar[] := array_remove(string_to_array(trim(coalesce(ifirms, '')), '~'), '');
+  n integer;
+BEGIN
+  IF ikey IS DISTINCT FROM 'acsegcode' THEN oresult := 'Error: Unknown master ' || coalesce(ikey, '') || '.'; RETURN; END IF;
+  IF cardinality(firms) = 0 THEN oresult := 'Error: Select a firm.'; RETURN; END IF;
+  IF iaction = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.ldmthic_accgroupmast WHERE upper(accgroupcode) = upper(icode) AND acprcode = ANY (firms)) THEN
+      oresult := 'Error: Account Group ' || icode || ' already exists for the firm.'; RETURN;
+    END IF;
+    INSERT INTO zensatro.ldmthic_accgroupmast (acprcode, accgroupcode, description, seperator, seperatorval)
+      SELECT f, upper(icode), idescription, ilevel, iupper FROM unnest(firms) f;
+    oresult := 'OK|Saved Successfully';
+  ELSIF iaction = 'U' THEN
+    UPDATE zensatro.ldmthic_accgroupmast SET description = idescription WHERE accgroupcode = upper(icode) AND acprcode = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN 'Error: No such account group for the selected firms.' ELSE 'OK|Updated Successfully' END;
+  ELSE
+    DELETE FROM zensatro.ldmthic_accgroupmast WHERE accgroupcode = upper(icode) AND acprcode = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN 'Error: No such account group for the selected firms.' ELSE 'OK|Deleted Successfully' END;
+  END IF;
+END $$;

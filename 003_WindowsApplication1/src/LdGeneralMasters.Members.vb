@@ -117,11 +117,18 @@ Public Module LdGeneralMastersGlobals
         Return Convert.ToString(ldt.Rows(0)(0))
     End Function
 
-    ' A stored procedure with the program's "name¥direction¥type¥value" parameters (LD_ExecProcedure);
-    ' the other program's user, password and connection names are this program's login.
+    ' A stored procedure of the other program (the account group's save): its entries, a bare key naming the master and
+    ' then "NAME=value" fields, are the procedure's inputs in order after its reply; the other program's user, password
+    ' and connection names are this program's login. Its procedures reply "OK|message" or "Error: reason.", which this
+    ' program's result codes (LD_ExecProcedure's mode 1) don't know: what the procedure did stands (mode 0) and its
+    ' reply comes back as it is.
     Public Function ExecProcedure(ByVal pcProcName As String, ByVal paParams As ArrayList, ByVal pcUser As String, ByVal pcPassword As String,
                                   ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String
-        Return LD_ExecProcedure(pcProcName, paParams, pcUser, pcPassword, pcDataString, pnCalledFrom)
+        Dim laParams As New ArrayList From {"oresult¥O¥C¥"}
+        For Each lcEntry As String In paParams
+            laParams.Add("i" & laParams.Count & "¥I¥C¥" & lcEntry.Substring(lcEntry.IndexOf("="c) + 1))
+        Next
+        Return LD_ExecProcedure(pcProcName, laParams, pcUser, pcPassword, pcDataString, 0)
     End Function
     Public ReadOnly Property gcProcDatabase As String
         Get

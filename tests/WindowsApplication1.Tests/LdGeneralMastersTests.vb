@@ -74,7 +74,7 @@ Public Class LdGeneralMastersTests
 
     ''' <summary>Runs the action and answers each message box it shows with the button named reply (OK where it has
     ''' none), as the user does, and a browse window by double-clicking the first row that holds reply; gives each
-    ''' window's caption and text.</summary>
+    ''' window's caption and text (a browse window's with the value it picked).</summary>
     Private Shared Function Replying(reply As String, action As Action) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
@@ -85,7 +85,7 @@ Public Class LdGeneralMastersTests
                                        Dim grid As DevExpress.XtraGrid.GridControl = f.Controls.Find("grconBrowse", True).Single()
                                        Dim view = CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
                                        Dim row = Enumerable.Range(0, view.RowCount).Where(Function(r) view.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Any(Function(c) CStr(view.GetRowCellValue(r, c)) = reply)).DefaultIfEmpty(-1).First()
-                                       shown.Add(f.Text)
+                                       shown.Add(f.Text & If(row < 0, "", ": " & reply))
                                        If row < 0 Then f.Close() : Continue For
                                        view.FocusedRowHandle = row
                                        GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(grid.Controls.OfType(Of DataGridView)().Single(), {EventArgs.Empty})
@@ -170,7 +170,7 @@ Public Class LdGeneralMastersTests
 
             ' Find it again through Browse (the user double-clicks its row), then change it.
             Field(screen, "cCtxtDpName").Text = ""
-            Assert.Contains("Browse : Depository Participant Master", Click(screen, "Browse", "IN300999"))
+            Assert.Contains("Browse : Depository Participant Master: IN300999", Click(screen, "Browse", "IN300999"))
             Assert.Equal("IN300999", Field(screen, "cTxtDpCode").Text)
             Assert.Equal("Central Depository Participant", Field(screen, "cCtxtDpName").Text)
             Click(screen, "Edit", "OK")
@@ -206,7 +206,7 @@ Public Class LdGeneralMastersTests
             Assert.Equal("TMC00", Field(screen, "cTxtTMClientCode").Text)
             ' Browse finds it again (the user double-clicks its row).
             Field(screen, "cTxtTradingMember").Text = ""
-            Assert.Contains("Browse : Trading Member Master", Click(screen, "Browse", "TMC00"))
+            Assert.Contains("Browse : Trading Member Master: TMC00", Click(screen, "Browse", "TMC00"))
             Assert.Equal("TM00", Field(screen, "cTxtTradingMember").Text)
 
             Click(screen, "Add", "OK")
@@ -514,6 +514,27 @@ Public Class LdGeneralMastersTests
             Dim shown = Click(screen, "Save", "Yes")
             Assert.Equal(tip, shownTips.Last())
             Assert.Single(shown)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+    ' The account group master (another program's screen) fills its look-ups and navigator from its tables (db/117);
+    ' only its grid's given SQL, which names acprcode in both its tables, stops with the database's error. Its Add and
+    ' Delete check role names that come from the hidden string table, so its save is not reached (README).
+    <Fact>
+    Public Sub AccountGroupMasterLoadsItsListsFromItsTables()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuAccountGroup", Any).GetValue(menu)
+        Try
+            Dim shown = Replying("OK", Sub()
+                                           item.PerformClick()
+                                           Application.DoEvents()
+                                       End Sub)
+            Assert.Contains("column reference ""acprcode"" is ambiguous", Assert.Single(shown))
+            Assert.Single(menu.MdiChildren, Function(f) f.GetType().Name = "frmLDAccGroupMaster")
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
