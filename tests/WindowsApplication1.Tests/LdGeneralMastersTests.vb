@@ -246,7 +246,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuLDCourier", "Courier")>
     <InlineData("mnuLDIntroducer", "Introducer")>
     <InlineData("mnuLdAnalystMast", "Analyst")>
-    Public Sub CourierIntroducerAndAnalystMastersSaveACodeForTheirFirms(menuItem As String, kind As String)
+    Public Sub CourierIntroducerAndAnalystMastersSaveFindChangeAndDeleteACode(menuItem As String, kind As String)
         Dim menu = LoggedInMenu()
         Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(menuItem, Any).GetValue(menu)
         Try
@@ -262,6 +262,16 @@ Public Class LdGeneralMastersTests
             Field(screen, "ctxtAdd1").Text = "1 Park Road"
             Field(screen, "ntxtPincode").Text = "400001"
             Assert.Contains(Click(screen, "Save", "Yes"), Function(m) m.EndsWith(kind & " Master: Saved Successfully."))
+            ' Find it again through Browse, change its name and delete it.
+            Field(screen, "ctxtName").Text = ""
+            Assert.Contains(Click(screen, "Browse", "I01"), Function(m) m.EndsWith(kind & ": I01"))
+            Assert.Equal("Ravi " & kind, Field(screen, "ctxtName").Text)
+            Click(screen, "Edit", "OK")
+            Field(screen, "ctxtName").Text = "Ravi K " & kind
+            Assert.Contains(Click(screen, "Save", "Yes"), Function(m) m.EndsWith(kind & " Master: Updated Successfully."))
+            Assert.Equal(2L, CLng(Scalar("select count(*) from ldbo.tbl" & kind & " where c" & kind & "code = 'I01' and c" & kind & "name = 'Ravi K " & kind & "'")))
+            Assert.Contains(Click(screen, "Delete", "Yes"), Function(m) m.EndsWith(kind & " Master: Deleted Successfully."))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.tbl" & kind & " where c" & kind & "code = 'I01'")))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
