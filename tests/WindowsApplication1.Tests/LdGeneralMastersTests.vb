@@ -74,7 +74,7 @@ Public Class LdGeneralMastersTests
 
     ''' <summary>Runs the action and answers each message box it shows with the button named reply (OK where it has
     ''' none), as the user does, and a browse window by double-clicking the first row that holds reply; gives each
-    ''' window's caption and text (a browse window's with the value it picked).</summary>
+    ''' window's caption and text (a browse window's with the value it picked, a spreadsheet's with its cells).</summary>
     Private Shared Function Replying(reply As String, action As Action) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
@@ -89,6 +89,12 @@ Public Class LdGeneralMastersTests
                                        If row < 0 Then f.Close() : Continue For
                                        view.FocusedRowHandle = row
                                        GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(grid.Controls.OfType(Of DataGridView)().Single(), {EventArgs.Empty})
+                                       Continue For
+                                   End If
+                                   If f.GetType().Name = "FrmSpreadSheet" Then
+                                       Dim sheet As DevExpress.Spreadsheet.Worksheet = CType(Field(f, "SpreadsheetCtrl"), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
+                                       shown.Add(f.Text & ": " & String.Join("|", From r In Enumerable.Range(1, 20) From c In "ABCDEF" Select CStr(sheet.Cells(c & r).Value)))
+                                       f.Close()
                                        Continue For
                                    End If
                                    Dim text = f.GetType().GetField("msgbox_text", Any)?.GetValue(f)
@@ -208,6 +214,8 @@ Public Class LdGeneralMastersTests
             Field(screen, "cTxtTradingMember").Text = ""
             Assert.Contains("Browse : Trading Member Master: TMC00", Click(screen, "Browse", "TMC00"))
             Assert.Equal("TM00", Field(screen, "cTxtTradingMember").Text)
+            ' Excel shows the grid's rows in a spreadsheet.
+            Assert.Contains(Click(screen, "Excel", "OK"), Function(m) m.Contains("|TMC00|"))
 
             Click(screen, "Add", "OK")
             Field(screen, "ChkCmbFirm").EditValue = "1"
