@@ -203,12 +203,13 @@ Public Class LdGeneralMastersTests
         Dim menu = LoggedInMenu()
         Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuTradingMemberDetails", Any).GetValue(menu)
         Try
-            Replying("OK", Sub()
-                               item.PerformClick()
-                               Application.DoEvents()
-                           End Sub)
+            Assert.Empty(Replying("OK", Sub()
+                                            item.PerformClick()
+                                            Application.DoEvents()
+                                        End Sub))
             Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmLdTradingMemberMaster")
-            ' It opens on the seeded trading member.
+            ' It opens on the seeded trading member, its firm ticked.
+            Assert.Equal(1, Rows(Field(screen, "grConFirm")).Select("FirmNumber = '1'").Single()("Select"))
             Assert.Equal("TMC00", Field(screen, "cTxtTMClientCode").Text)
             ' Browse finds it again (the user double-clicks its row).
             Field(screen, "cTxtTradingMember").Text = ""
