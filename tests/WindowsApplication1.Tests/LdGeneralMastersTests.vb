@@ -73,12 +73,30 @@ Public Class LdGeneralMastersTests
     End Sub
 
     ''' <summary>Runs the action and answers each message box it shows with the button named reply (OK where it has
-    ''' none), as the user does; gives each box's caption and text.</summary>
+    ''' none), as the user does, and a browse window by double-clicking the first row that holds reply; gives each
+    ''' window's caption and text (a browse window's with the value it picked, a spreadsheet's with its cells).</summary>
     Private Shared Function Replying(reply As String, action As Action) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   If TypeOf f Is WindowsApplication1.FrmCommonBrowse Then
+                                       If Not f.Visible Then Continue For
+                                       Dim grid As DevExpress.XtraGrid.GridControl = f.Controls.Find("grconBrowse", True).Single()
+                                       Dim view = CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                                       Dim row = Enumerable.Range(0, view.RowCount).Where(Function(r) view.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Any(Function(c) CStr(view.GetRowCellValue(r, c)) = reply)).DefaultIfEmpty(-1).First()
+                                       shown.Add(f.Text & If(row < 0, "", ": " & reply))
+                                       If row < 0 Then f.Close() : Continue For
+                                       view.FocusedRowHandle = row
+                                       GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(grid.Controls.OfType(Of DataGridView)().Single(), {EventArgs.Empty})
+                                       Continue For
+                                   End If
+                                   If f.GetType().Name = "FrmSpreadSheet" Then
+                                       Dim sheet As DevExpress.Spreadsheet.Worksheet = CType(Field(f, "SpreadsheetCtrl"), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
+                                       shown.Add(f.Text & ": " & String.Join("|", From r In Enumerable.Range(1, 20) From c In "ABCDEF" Select CStr(sheet.Cells(c & r).Value)))
+                                       f.Close()
+                                       Continue For
+                                   End If
                                    Dim text = f.GetType().GetField("msgbox_text", Any)?.GetValue(f)
                                    shown.Add(f.Text & ": " & CStr(text))
                                    Dim buttons = f.Controls.OfType(Of Button)().ToList()
@@ -156,14 +174,17 @@ Public Class LdGeneralMastersTests
             ' Escape leaves the add, as the user does.
             Replying("Yes", Sub() screen.GetType().GetMethod("frmLDDepositoryMaster_KeyDown", Any).Invoke(screen, {screen, New KeyEventArgs(Keys.Escape)}))
 
-            ' Find it again with the navigator's first button (it shows the participant and ticks its firms), then change it.
-            Navigate(screen, "|<")
+            ' Find it again through Browse (the user double-clicks its row), then change it.
+            Field(screen, "cCtxtDpName").Text = ""
+            Assert.Contains("Browse : Depository Participant Master: IN300999", Click(screen, "Browse", "IN300999"))
             Assert.Equal("IN300999", Field(screen, "cTxtDpCode").Text)
+            Assert.Equal("Central Depository Participant", Field(screen, "cCtxtDpName").Text)
             Click(screen, "Edit", "OK")
             Field(screen, "cCtxtDpName").Text = "Renamed Participant"
             Assert.Contains("ZENSATRO -Depository Master: Record Updated Successfully", Click(screen, "Save", "Yes"))
+            ' Browse shows the participant of the firm of its row: the change is that firm's.
             grid = Rows(Field(screen, "grConDepository"))
-            Assert.Equal(2, grid.Select("[DP Code] = 'IN300999' AND [Depository Name] = 'Renamed Participant'").Length)
+            Assert.Equal(1, grid.Select("[DP Code] = 'IN300999' AND [Depository Name] = 'Renamed Participant'").Length)
 
             ' Delete it from the firm shown.
             Navigate(screen, "|<")
@@ -182,13 +203,20 @@ Public Class LdGeneralMastersTests
         Dim menu = LoggedInMenu()
         Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuTradingMemberDetails", Any).GetValue(menu)
         Try
-            Replying("OK", Sub()
-                               item.PerformClick()
-                               Application.DoEvents()
-                           End Sub)
+            Assert.Empty(Replying("OK", Sub()
+                                            item.PerformClick()
+                                            Application.DoEvents()
+                                        End Sub))
             Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmLdTradingMemberMaster")
-            ' It opens on the seeded trading member.
+            ' It opens on the seeded trading member, its firm ticked.
+            Assert.Equal(1, Rows(Field(screen, "grConFirm")).Select("FirmNumber = '1'").Single()("Select"))
             Assert.Equal("TMC00", Field(screen, "cTxtTMClientCode").Text)
+            ' Browse finds it again (the user double-clicks its row).
+            Field(screen, "cTxtTradingMember").Text = ""
+            Assert.Contains("Browse : Trading Member Master: TMC00", Click(screen, "Browse", "TMC00"))
+            Assert.Equal("TM00", Field(screen, "cTxtTradingMember").Text)
+            ' Excel shows the grid's rows in a spreadsheet.
+            Assert.Contains(Click(screen, "Excel", "OK"), Function(m) m.Contains("|TMC00|"))
 
             Click(screen, "Add", "OK")
             Field(screen, "ChkCmbFirm").EditValue = "1"
@@ -227,7 +255,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuLDCourier", "Courier")>
     <InlineData("mnuLDIntroducer", "Introducer")>
     <InlineData("mnuLdAnalystMast", "Analyst")>
-    Public Sub CourierIntroducerAndAnalystMastersSaveACodeForTheirFirms(menuItem As String, kind As String)
+    Public Sub CourierIntroducerAndAnalystMastersSaveFindChangeAndDeleteACode(menuItem As String, kind As String)
         Dim menu = LoggedInMenu()
         Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(menuItem, Any).GetValue(menu)
         Try
@@ -243,6 +271,16 @@ Public Class LdGeneralMastersTests
             Field(screen, "ctxtAdd1").Text = "1 Park Road"
             Field(screen, "ntxtPincode").Text = "400001"
             Assert.Contains(Click(screen, "Save", "Yes"), Function(m) m.EndsWith(kind & " Master: Saved Successfully."))
+            ' Find it again through Browse, change its name and delete it.
+            Field(screen, "ctxtName").Text = ""
+            Assert.Contains(Click(screen, "Browse", "I01"), Function(m) m.EndsWith(kind & ": I01"))
+            Assert.Equal("Ravi " & kind, Field(screen, "ctxtName").Text)
+            Click(screen, "Edit", "OK")
+            Field(screen, "ctxtName").Text = "Ravi K " & kind
+            Assert.Contains(Click(screen, "Save", "Yes"), Function(m) m.EndsWith(kind & " Master: Updated Successfully."))
+            Assert.Equal(2L, CLng(Scalar("select count(*) from ldbo.tbl" & kind & " where c" & kind & "code = 'I01' and c" & kind & "name = 'Ravi K " & kind & "'")))
+            Assert.Contains(Click(screen, "Delete", "Yes"), Function(m) m.EndsWith(kind & " Master: Deleted Successfully."))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.tbl" & kind & " where c" & kind & "code = 'I01'")))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
@@ -417,5 +455,110 @@ Public Class LdGeneralMastersTests
                 If Not host.HasExited Then host.Kill() : host.WaitForExit()
             End Try
         End Using
+    End Sub
+    ''' <summary>The first value the query gives, as the program reads its tables (LdBrokerageTests.Scalar).</summary>
+    Private Shared Function Scalar(sql As String) As Object
+        Return GetType(LdBrokerageTests).GetMethod("Scalar", Any).Invoke(Nothing, {sql})
+    End Function
+
+    ''' <summary>The screen's tips, as the user reads them beside its boxes.</summary>
+    Private Shared Function Tips(screen As Form) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim tooltip As DevExpress.Utils.ToolTipController = screen.GetType().GetField("moCcmTooltip", Any).GetValue(screen)
+        AddHandler tooltip.BeforeShow, Sub(s, e) shown.Add(e.ToolTip.Trim())
+        Return shown
+    End Function
+
+    ' The exchange master saves an exchange for the firms chosen through sp_ldexchangecreation; its records come from
+    ' the hidden string table (README), so its own check for a code that exists is where the user meets it again.
+    <Fact>
+    Public Sub ExchangeMasterSavesAnExchangeForItsFirms()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuexchangecreation", Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmLdExchangeCreation")
+            Dim shownTips = Tips(screen)
+            Dim fill = Sub()
+                           Click(screen, "Add", "OK")
+                           Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+                           Field(screen, "ctxtExchangeCode").Text = "NCX"
+                           Field(screen, "CtxtExchangeName").Text = "New Commodity Exchange"
+                           Field(screen, "leOperationType").EditValue = "N"
+                           Field(screen, "leCCCMCode").EditValue = "NSE"
+                           Field(screen, "cboDownloadCode").Text = "NCX1"
+                           Field(screen, "ctxtWapOption").Text = "Y"
+                           Field(screen, "ntxtOrderPreference").Text = "1"
+                       End Sub
+            fill()
+            Field(screen, "CtxtExchangeName").Text = ""
+            Click(screen, "Save", "Yes")
+            Assert.Contains("Enter the exchange name.", shownTips)
+            fill()
+            Assert.Contains("ZENSATRO - Exchange Creation: Saved Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Equal(2L, CLng(Scalar("select count(*) from ldbo.tblexchangecreation where code = 'NCX' and cexchangename = 'New Commodity Exchange'")))
+            ' The same code again: the screen's check finds it before the save.
+            fill()
+            Assert.DoesNotContain("ZENSATRO - Exchange Creation: Saved Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Contains("CEXCHANGENAME code already exists.", shownTips)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+    ' The sub-group master and the book type setup check their fields before the save; the branches of the one and
+    ' the exchanges of the other come from the hidden string table (README), so the save stops on that check.
+    <Theory>
+    <InlineData("mnuldsubgrpmaster", "frmLdSubgroupmaster", "ctxtSubGrpCode", "CtxtSubGrpName", "No Branch Exists.")>
+    <InlineData("mnubooktypesetup", "FrmLdBookTypeSetup", "ctxtDematBookType", "ctxtCDSLBookType", "Exchange Name Can Not be Empty")>
+    Public Sub SaveStopsOnTheListTheHiddenStringsFill(menuItem As String, screenName As String, code As String, name As String, tip As String)
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(menuItem, Any).GetValue(menu)
+        Try
+            Replying("OK", Sub()
+                               item.PerformClick()
+                               Application.DoEvents()
+                           End Sub)
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName)
+            Dim shownTips = Tips(screen)
+            Click(screen, "Add", "OK")
+            Field(screen, "chkCboEditFirmNo").EditValue = "1"
+            Field(screen, code).Text = "SG01"
+            Field(screen, name).Text = "Sub Group One"
+            Dim shown = Click(screen, "Save", "Yes")
+            Assert.Equal(tip, shownTips.Last())
+            Assert.Single(shown)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+    ' The account group master (another program's screen) fills its look-ups and navigator from its tables (db/117);
+    ' only its grid's given SQL, which names acprcode in both its tables, stops with the database's error. Its Add and
+    ' Delete check role names that come from the hidden string table, so its save is not reached (README).
+    <Fact>
+    Public Sub AccountGroupMasterLoadsItsListsFromItsTables()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuAccountGroup", Any).GetValue(menu)
+        Try
+            Dim shown = Replying("OK", Sub()
+                                           item.PerformClick()
+                                           Application.DoEvents()
+                                       End Sub)
+            Assert.Contains("column reference ""acprcode"" is ambiguous", Assert.Single(shown))
+            Assert.Single(menu.MdiChildren, Function(f) f.GetType().Name = "frmLDAccGroupMaster")
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
     End Sub
 End Class
