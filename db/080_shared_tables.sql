@@ -23,10 +23,12 @@ CREATE TABLE zensatro.exchange (code varchar(10), cexchangename varchar(100), cs
 INSERT INTO zensatro.exchange VALUES ('NSE', 'NATIONAL STOCK EXCHANGE', 'CASH'), ('BSE', 'BOMBAY STOCK EXCHANGE', 'CASH'),
   ('MCX', 'MULTI COMMODITY EXCHANGE', 'COMMODITY');
 
--- The back office's accounts: clients, banks (fibstype "Bank ...") and terminals (ctermcode).
+-- The back office's accounts: clients, banks (fibstype "Bank ..."), terminals (ctermcode) and its own accounts (code "Fa...",
+-- with their branch, restricted branch access Y/N and GST type).
 CREATE TABLE zensatro.ldfibs (
   firmnumber varchar(10), code varchar(20), oowncode varchar(20), fibsacct varchar(100), fibstype varchar(30),
-  ctermcode varchar(20), cbranchcode varchar(20), family varchar(20), groupcode varchar(20), subcode varchar(20)
+  ctermcode varchar(20), cbranchcode varchar(20), family varchar(20), groupcode varchar(20), subcode varchar(20),
+  brcode varchar(20), crestrict varchar(1), naccounttype numeric
 );
 
 -- Products: an L&D firm's products by number, and the product master's products by code.

@@ -17,8 +17,8 @@ CREATE TABLE zensatro.tblutisuspension (csuspensioncode varchar(10) PRIMARY KEY,
 CREATE VIEW zensatro.tbluticitymaster AS SELECT * FROM zensatro.tbluticitymast;
 
 -- The lookups the names come from: the L&D bank accounts and client categories, the KRA states, the CDSL occupations.
-CREATE TABLE zensatro.bankaccts (fibsacct varchar(100) PRIMARY KEY);
-INSERT INTO zensatro.bankaccts (fibsacct) VALUES ('HDFC'), ('AXIS'), ('CANARA');
+CREATE TABLE zensatro.bankaccts (fibsacct varchar(100) PRIMARY KEY, oowncode varchar(20), firmnumber varchar(10));
+INSERT INTO zensatro.bankaccts (fibsacct, oowncode, firmnumber) VALUES ('HDFC', 'B01', '1'), ('AXIS', 'B02', '1'), ('CANARA', 'B03', '1');
 CREATE TABLE zensatro.tbllducccategory (cucccategorycode varchar(10) PRIMARY KEY, cucccategorydesc varchar(100));
 INSERT INTO zensatro.tbllducccategory (cucccategorycode, cucccategorydesc) VALUES ('01', 'INDIVIDUAL'), ('02', 'PARTNERSHIP'), ('03', 'HUF');
 CREATE TABLE zensatro.tblccmkrastates (cstatecode varchar(10) PRIMARY KEY, cstatedesc varchar(100));

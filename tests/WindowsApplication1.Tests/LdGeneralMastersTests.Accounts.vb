@@ -1,0 +1,111 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The L&D general masters' setup accounts, reference, family setting, MVM margin, automated e-mail and courier screens:
+' their jobs through the menu item and the screen's own toolbar, after an HO login (LdGeneralMastersTests.vb).
+Partial Public Class LdGeneralMastersTests
+    ''' <summary>Clicks the menu item and gives the screen it opened (shown: the messages it showed).</summary>
+    Private Shared Function Opened(menu As WindowsApplication1.frmMenu, item As DevExpress.XtraBars.BarItem, screen As String, Optional ByRef shown As List(Of String) = Nothing) As Form
+        shown = Replying("OK", Sub()
+                                   item.PerformClick()
+                                   Application.DoEvents()
+                               End Sub)
+        Return menu.MdiChildren.Single(Function(f) f.GetType().Name = screen)
+    End Function
+
+    ''' <summary>Runs the screen's own handler named, with its arguments, answering its messages with reply.</summary>
+    Private Shared Function Handle(form As Object, handler As String, reply As String, ParamArray args As Object()) As List(Of String)
+        Return Replying(reply, Sub() form.GetType().GetMethod(handler, Any).Invoke(form, args))
+    End Function
+
+    <Fact>
+    Public Sub SetupAccountsAddsAnAccountWithTwoBanksForTwoFirmsFindsChangesAndDeletesIt()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuSetupAccounts", Any).GetValue(menu)
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Opened(menu, item, "frmSetupAccounts", shown)
+            Assert.Empty(shown)
+            Dim bar As DevExpress.XtraBars.BarManager = Field(screen, "BrMainMenu")
+            Dim press = Function(name As String, reply As String) Replying(reply, Sub()
+                                                                                    bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = name).PerformClick()
+                                                                                    Application.DoEvents()
+                                                                                End Sub)
+            Assert.Empty(press("Add", "OK"))
+            Field(screen, "ccboFirmnumber").EditValue = "1, 2"
+            Field(screen, "ctxtAcCode").Text = "SUSP01"
+            Field(screen, "ctxtAcName").Text = "SUSPENSE ACCOUNT"
+            Field(screen, "ctxtcChequeName").Text = "CCM SUSPENSE"
+            Field(screen, "ctxtAddress1").Text = "1 Dalal Street"
+            Field(screen, "ctxtCity").Text = "MUMBAI"
+            Field(screen, "ctxtPinCode").Text = "400001"
+            Field(screen, "ctxtEmailID").Text = "suspense@ccm.example"
+            ' The first bank through the bank fields, the second in the grid's new row (Enter), named by its bank.
+            Field(screen, "leldBankName").EditValue = "B01"
+            Field(screen, "ctxtldbankacno").Text = "50100012345"
+            Assert.Empty(Handle(screen, "ctxtldbankacno_Validating", "OK", Field(screen, "ctxtldbankacno"), New System.ComponentModel.CancelEventArgs()))
+            Dim banks As DevExpress.XtraGrid.Views.Grid.GridView = Field(screen, "grVwldbankdetails")
+            Assert.Empty(Handle(screen, "grVwldbankdetails_KeyDown", "OK", banks, New KeyEventArgs(Keys.Enter)))
+            Replying("OK", Sub()
+                               banks.SetRowCellValue(1, "BankName", "AXIS")
+                               banks.SetRowCellValue(1, "A/C No.", "91702000")
+                           End Sub)
+            Assert.Equal("B02", banks.GetRowCellValue(1, "BankCode"))
+            Assert.Contains(press("Save", "Yes"), Function(m) m.EndsWith(": Account Saved Successfully"))
+
+            ' Listed once per firm in the navigator; found again through it (First, then Next to its row) with both banks.
+            Dim listed As DataTable = CType(Field(screen, "DnFillDisplay"), Object).DataSource
+            Assert.Equal(2, listed.Select("oowncode = 'SUSP01'").Length)
+            Field(screen, "ctxtAcName").Text = ""
+            Dim navigator As Control = Field(screen, "DnFillDisplay")
+            Dim buttons = navigator.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of Button)()).ToList()
+            Dim navigate = Sub(text As String) Assert.Empty(Replying("OK", Sub() GetType(Button).GetMethod("OnClick", Any).Invoke(buttons.First(Function(b) b.Text = text), {EventArgs.Empty})))
+            navigate("|<")
+            For Each r In listed.Rows.Cast(Of DataRow).TakeWhile(Function(x) CStr(x("oowncode")) <> "SUSP01")
+                navigate(">")
+            Next
+            Assert.Equal("SUSP01", Field(screen, "ctxtAcCode").Text)
+            Assert.Equal("SUSPENSE ACCOUNT", Field(screen, "ctxtAcName").Text)
+            Assert.Equal("CCM SUSPENSE", Field(screen, "ctxtcChequeName").Text)
+            Assert.Equal("1 Dalal Street", Field(screen, "ctxtAddress1").Text)
+            Assert.Equal("suspense@ccm.example", Field(screen, "ctxtEmailID").Text)
+            Assert.Equal(2, banks.RowCount)
+
+            ' The same code again for firm 1, which has it: the procedure refuses it; Escape leaves the add.
+            press("Add", "OK")
+            Field(screen, "ccboFirmnumber").EditValue = "1"
+            Field(screen, "ctxtAcCode").Text = "SUSP01"
+            Field(screen, "ctxtAcName").Text = "AGAIN"
+            Field(screen, "ctxtcChequeName").Text = "AGAIN"
+            Assert.Contains(press("Save", "Yes"), Function(m) m.EndsWith(": Account Code SUSP01 already exists."))
+            Handle(screen, "frmSetupAccounts_KeyDown", "Yes", screen, New KeyEventArgs(Keys.Escape))
+            Assert.Equal("SUSP01", Field(screen, "ctxtAcCode").Text)
+
+            ' Its firm grid shows it for firm 2: change its name there only, then delete it in each firm.
+            Dim firms As DevExpress.XtraGrid.Views.Grid.GridView = Field(screen, "grvwFirmDetail")
+            Assert.Equal(2, firms.RowCount)
+            firms.FocusedRowHandle = 1
+            Assert.Empty(Handle(screen, "grvwFirmDetail_RowCellClick", "OK", firms, Nothing))
+            Assert.Equal("2", Field(screen, "ctxtFirmnumber").Text)
+            Assert.Empty(press("Edit", "OK"))
+            Field(screen, "ctxtAcName").Text = "SUSPENSE A/C"
+            Assert.Contains(press("Save", "Yes"), Function(m) m.EndsWith(": Account Updated Successfully"))
+            listed = CType(Field(screen, "DnFillDisplay"), Object).DataSource
+            Assert.Equal("SUSPENSE A/C", listed.Select("oowncode = 'SUSP01' AND firmnumber = '2'").Single()("fibsacct"))
+            Assert.Equal("SUSPENSE ACCOUNT", listed.Select("oowncode = 'SUSP01' AND firmnumber = '1'").Single()("fibsacct"))
+            firms.FocusedRowHandle = 1
+            Handle(screen, "grvwFirmDetail_RowCellClick", "OK", firms, Nothing)
+            Assert.Contains(press("Delete", "Yes"), Function(m) m.EndsWith(": Account Deleted Successfully"))
+            listed = CType(Field(screen, "DnFillDisplay"), Object).DataSource
+            Assert.Equal("1", listed.Select("oowncode = 'SUSP01'").Single()("firmnumber"))
+            Assert.Equal("1", Field(screen, "ctxtFirmnumber").Text)
+            Assert.Contains(press("Delete", "Yes"), Function(m) m.EndsWith(": Account Deleted Successfully"))
+            Assert.Empty(CType(CType(Field(screen, "DnFillDisplay"), Object).DataSource, DataTable).Select("oowncode = 'SUSP01'"))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+End Class
