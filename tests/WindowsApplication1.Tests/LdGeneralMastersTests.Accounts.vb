@@ -1,8 +1,8 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The L&D general masters' setup accounts, reference, family setting, MVM margin, automated e-mail and courier screens:
-' their jobs through the menu item and the screen's own toolbar, after an HO login (LdGeneralMastersTests.vb).
+' The L&D general masters' setup accounts and MVM margin screens: their jobs through the menu item and the screen's own
+' toolbar, after an HO login (LdGeneralMastersTests.vb).
 Partial Public Class LdGeneralMastersTests
     ''' <summary>Clicks the menu item and gives the screen it opened (shown: the messages it showed).</summary>
     Private Shared Function Opened(menu As WindowsApplication1.frmMenu, item As DevExpress.XtraBars.BarItem, screen As String, Optional ByRef shown As List(Of String) = Nothing) As Form
@@ -119,44 +119,6 @@ Partial Public Class LdGeneralMastersTests
             ' before any firm is chosen from the hidden string table's query, stops with the program's error.
             Assert.Single(Rows(Field(screen, "grConFirm")).Select("ACPRCODE = '1'"))
             Assert.Contains("Procedure      BindcmbExchange", shown.Single())
-        Finally
-            For Each f In menu.MdiChildren
-                f.Dispose()
-            Next
-            item.Enabled = True
-        End Try
-    End Sub
-    <Fact>
-    Public Sub CourierMasterFindsChangesAndDeletesACourier()
-        Dim menu = LoggedInMenu()
-        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuLDCourier", Any).GetValue(menu)
-        Try
-            Dim screen = Opened(menu, item, "FrmLDCourOrIntroOrAnalystMaster")
-            Click(screen, "Add", "OK")
-            Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
-            Field(screen, "ctxtCode").Text = "CR9"
-            Field(screen, "ctxtName").Text = "Blue Dart"
-            Field(screen, "ctxtAdd1").Text = "2 Marine Lines"
-            Field(screen, "ntxtPincode").Text = "400020"
-            Assert.Contains(Click(screen, "Save", "Yes"), Function(m) m.EndsWith("Courier Master: Saved Successfully."))
-
-            ' Found again in its grid (once per firm): focusing its row of firm 2 shows it.
-            Dim grid = Rows(Field(screen, "grConAllData"))
-            Assert.Equal(2, grid.Select("Code = 'CR9'").Length)
-            Dim focus = Sub(firm As String) Replying("OK", Sub() Field(screen, "grVWAllData").FocusedRowHandle = grid.Rows.IndexOf(grid.Select("Code = 'CR9' AND FirmNumber = '" & firm & "'").Single()))
-            focus("1")
-            Field(screen, "ctxtName").Text = ""
-            focus("2")
-            Assert.Equal("Blue Dart", Field(screen, "ctxtName").Text)
-            Assert.Equal("2 Marine Lines", Field(screen, "ctxtAdd1").Text)
-
-            Click(screen, "Edit", "OK")
-            Field(screen, "ctxtName").Text = "Blue Dart Express"
-            Assert.Contains(Click(screen, "Save", "Yes"), Function(m) m.EndsWith("Courier Master: Updated Successfully."))
-            Assert.Equal(2, Rows(Field(screen, "grConAllData")).Select("Code = 'CR9' AND Name = 'Blue Dart Express'").Length)
-
-            Assert.Contains(Click(screen, "Delete", "Yes"), Function(m) m.EndsWith("Courier Master: Deleted Successfully."))
-            Assert.Empty(Rows(Field(screen, "grConAllData")).Select("Code = 'CR9'"))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
