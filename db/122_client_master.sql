@@ -104,6 +104,13 @@ ALTER TABLE zensatro.tblcdslcldetails ADD COLUMN IF NOT EXISTS cbranchcode varch
 CREATE TABLE IF NOT EXISTS zensatro.tblnsdlcldetails (ncommonclientnumber numeric);
 ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000);
 
+-- The rows of the client's grids that the save keeps: the L&D tab's segments and jobbing brokerage schemes, and the
+-- other firms it trades under (the multi-firm tab).
+CREATE TABLE zensatro.tblldclsegment (ncommonclientnumber numeric, cexchange varchar(20), csegment varchar(40),
+    cstatus varchar(10));
+CREATE TABLE zensatro.tblldclbrokerage (ncommonclientnumber numeric, cexchange varchar(20), cbrokeragecode varchar(20));
+CREATE TABLE zensatro.tblclmultifirm (ncommonclientnumber numeric, cfirmname varchar(100), cclientcode varchar(20));
+
 -- New adds a client under the next common client number, unless its code is another client's; Mod changes the
 -- client of that code. Answers "99" and a message when done, else "01" and the refusal.
 CREATE PROCEDURE zensatro.sp_saveclientmaster(OUT oresult varchar, icmode varchar, icclientcode varchar,
@@ -111,7 +118,7 @@ CREATE PROCEDURE zensatro.sp_saveclientmaster(OUT oresult varchar, icmode varcha
     icmobile varchar, icemail varchar, ickraapplno varchar, icipvempcode varchar, icplaceofbirth varchar,
     ictaxpayerid varchar, icfirmnumber varchar, icbranchcode varchar, icfamilycode varchar,
     icowncode varchar, icterminalid varchar, iccdslbranch varchar, iccdslboid varchar, icnsdlbranch varchar,
-    icuser varchar)
+    icuser varchar, icsegments varchar, icbrokerage varchar, icfirms varchar)
 LANGUAGE plpgsql SECURITY DEFINER AS $$
 DECLARE
   n numeric;
@@ -139,6 +146,19 @@ BEGIN
     cfamilycode = icfamilycode, cowncode = icowncode, cterminalid = icterminalid WHERE ncommonclientnumber = n;
   UPDATE zensatro.tblcdslcldetails SET cbranchcode = iccdslbranch, cclientboid = iccdslboid WHERE ncommonclientnumber = n;
   UPDATE zensatro.tblnsdlcldetails SET cbranchcode = icnsdlbranch WHERE ncommonclientnumber = n;
+  -- Each grid comes as its rows, one a line, its cells split by tabs; its rows replace the ones kept.
+  DELETE FROM zensatro.tblldclsegment WHERE ncommonclientnumber = n;
+  INSERT INTO zensatro.tblldclsegment (ncommonclientnumber, cexchange, csegment, cstatus)
+    SELECT n, split_part(r, E'\t', 1), split_part(r, E'\t', 2), split_part(r, E'\t', 3)
+    FROM unnest(string_to_array(icsegments, E'\n')) r WHERE replace(r, E'\t', '') <> '';
+  DELETE FROM zensatro.tblldclbrokerage WHERE ncommonclientnumber = n;
+  INSERT INTO zensatro.tblldclbrokerage (ncommonclientnumber, cexchange, cbrokeragecode)
+    SELECT n, split_part(r, E'\t', 1), split_part(r, E'\t', 2)
+    FROM unnest(string_to_array(icbrokerage, E'\n')) r WHERE replace(r, E'\t', '') <> '';
+  DELETE FROM zensatro.tblclmultifirm WHERE ncommonclientnumber = n;
+  INSERT INTO zensatro.tblclmultifirm (ncommonclientnumber, cfirmname, cclientcode)
+    SELECT n, split_part(r, E'\t', 1), split_part(r, E'\t', 2)
+    FROM unnest(string_to_array(icfirms, E'\n')) r WHERE replace(r, E'\t', '') <> '';
   oresult := '99Client ' || icclientcode || ' Saved Successfully';
 END $$;
 
@@ -153,6 +173,9 @@ BEGIN
   DELETE FROM zensatro.tblldcldetails WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblcdslcldetails WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblnsdlcldetails WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblldclsegment WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblldclbrokerage WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblclmultifirm WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblclmast WHERE ncommonclientnumber = n;
   oresult := '99Client ' || icclientcode || ' Deleted Successfully';
 END $$;
@@ -172,4 +195,26 @@ BEGIN
     LEFT JOIN zensatro.tblnsdlcldetails n ON n.ncommonclientnumber = m.ncommonclientnumber
     WHERE m.cclientcode = icclientcode;
   oresult := '99~';
+END $$;
+
+-- The rows of the client's grids under the grid's column names, each in a table of its own for this transaction
+-- (the caller reads them before it commits); none for a code no client has, which gives a new client's grids their
+-- columns.
+CREATE PROCEDURE zensatro.sp_clientmastergrids(OUT oresult varchar, icclientcode varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  DROP TABLE IF EXISTS tt_clientsegment, tt_clientbrokerage, tt_clientmultifirm;
+  CREATE TEMP TABLE tt_clientsegment ON COMMIT DROP AS
+    SELECT s.cexchange AS "Exchange", s.csegment AS "Segment", s.cstatus AS "Status"
+    FROM zensatro.tblldclsegment s JOIN zensatro.tblclmast m ON m.ncommonclientnumber = s.ncommonclientnumber
+    WHERE m.cclientcode = icclientcode ORDER BY s.ctid;
+  CREATE TEMP TABLE tt_clientbrokerage ON COMMIT DROP AS
+    SELECT b.cexchange AS "vc_exchange", b.cbrokeragecode AS "CJOBBINGBROKCODE"
+    FROM zensatro.tblldclbrokerage b JOIN zensatro.tblclmast m ON m.ncommonclientnumber = b.ncommonclientnumber
+    WHERE m.cclientcode = icclientcode ORDER BY b.ctid;
+  CREATE TEMP TABLE tt_clientmultifirm ON COMMIT DROP AS
+    SELECT f.cfirmname AS "LD_FIRMNAME", f.cclientcode AS "CTXTMFBROKERCODE"
+    FROM zensatro.tblclmultifirm f JOIN zensatro.tblclmast m ON m.ncommonclientnumber = f.ncommonclientnumber
+    WHERE m.cclientcode = icclientcode ORDER BY f.ctid;
+  oresult := '99';
 END $$;

@@ -2,8 +2,10 @@
 ' btnSave, btnEdit, btnDelete) and the keyboard calls them by name (.89: Ctrl+N, Ctrl+S, Ctrl+E, Ctrl+D), but no file
 ' held them, nor the Escape reset (ESCfee) and the Ctrl+F and Ctrl+B jumps: written from those callers. A client is
 ' kept in this program's client tables (tblclmast with its general, KRA, FATCA, L&D, CDSL and NSDL details, as the
-' client reports read them) through sp_saveclientmaster and sp_deleteclientmaster (db/122_client_master.sql). The open
-' mode that .89's keys follow (mstrOpenMode) is empty while no client is entered or changed, else New or Mod.
+' client reports read them) through sp_saveclientmaster and sp_deleteclientmaster (db/122_client_master.sql), with the
+' rows of its L&D segment and jobbing brokerage grids and of the multi-firm grid, which sp_clientmastergrid gives back
+' (no piece that binds them builds: their SQL is hidden or another program's). The open mode that .89's keys follow
+' (mstrOpenMode) is empty while no client is entered or changed, else New or Mod.
 Imports DevExpress.XtraEditors
 
 Partial Public Class FrmClientMaster_New
@@ -11,6 +13,7 @@ Partial Public Class FrmClientMaster_New
     Friend Sub NewClient() Handles Me.btnNew
         ESCfee()
         mstrOpenMode = g_str_New
+        EnableDisablegrids(True)
         ctxtClientCode.Enabled = True
         ctxtClientCode.Focus()
     End Sub
@@ -19,6 +22,7 @@ Partial Public Class FrmClientMaster_New
     Friend Sub EditClient() Handles Me.btnEdit
         If Not FindClient() Then Exit Sub
         mstrOpenMode = g_str_mod
+        EnableDisablegrids(True)
     End Sub
 
     ''' <summary>
@@ -65,6 +69,9 @@ Partial Public Class FrmClientMaster_New
             .Add("iccdslboid¥I¥C¥" & loUsrCDSLDetails.ctxtcdslboid.Text.Trim())
             .Add("icnsdlbranch¥I¥C¥" & loUsrNSDLDetails.ctxtnsdlbranch.Text.Trim())
             .Add("icuser¥I¥C¥" & gcUserId)
+            .Add("icsegments¥I¥C¥" & GridRows(loUsrLDDetails.grconldsegmentinformation))
+            .Add("icbrokerage¥I¥C¥" & GridRows(loUsrLDDetails.grconldjobbingbrokerage))
+            .Add("icfirms¥I¥C¥" & GridRows(loUsrMultiFirm.grConMultifirmDetails))
         End With
         ' The answer starts with its status, 99 when the client is kept, then its message.
         Dim lcResult As String = CStr(LD_ExecProcedure("ZENSATRO.sp_saveclientmaster", loFields, gcUserId, gcUserPass, gcDataString(0), 1))
@@ -72,6 +79,7 @@ Partial Public Class FrmClientMaster_New
         If lcResult.StartsWith("99") Then
             mstrOpenMode = ""
             ctxtClientCode.Enabled = False
+            EnableDisablegrids(False)
         Else
             ctxtClientCode.Focus()
         End If
@@ -90,6 +98,7 @@ Partial Public Class FrmClientMaster_New
     ''' <summary>Escape's reset: clears every tab, locks the client code and leaves the open mode.</summary>
     Friend Sub ESCfee()
         Call New LDcommonFunctions().LD_ClearControls(Me)
+        ShowClientGrids("")
         ctxtClientCode.Enabled = False
         mstrOpenMode = ""
     End Sub
@@ -144,6 +153,29 @@ Partial Public Class FrmClientMaster_New
             loUsrCDSLDetails.ctxtcdslboid.Text = .Item("cclientboid").ToString()
             loUsrNSDLDetails.ctxtnsdlbranch.Text = .Item("cnsdlbranch").ToString()
         End With
+        ShowClientGrids(ctxtClientCode.Text)
         Return True
+    End Function
+
+    ''' <summary>
+    ''' Binds the grids the save keeps to the client's rows (none for a blank code, which gives a new client's grids
+    ''' their columns): the L&amp;D tab's segments and jobbing brokerage, and the multi-firm tab's firms.
+    ''' </summary>
+    Private Sub ShowClientGrids(lcClientCode As String)
+        Dim loFields As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & lcClientCode}
+        Dim loQueries As New ArrayList From {"select * from tt_clientsegment¥Segments", "select * from tt_clientbrokerage¥Brokerage", "select * from tt_clientmultifirm¥Firms"}
+        Dim lcError As String = ""
+        Dim ldsRows As DataSet = LD_ExecProcedureTemp("ZENSATRO.sp_clientmastergrids", loFields, 0, loQueries, lcError)
+        If ldsRows Is Nothing OrElse ldsRows.Tables.Count < 3 Then Exit Sub
+        loUsrLDDetails.grconldsegmentinformation.DataSource = ldsRows.Tables("Segments").DefaultView
+        loUsrLDDetails.grconldjobbingbrokerage.DataSource = ldsRows.Tables("Brokerage").DefaultView
+        loUsrMultiFirm.grConMultifirmDetails.DataSource = ldsRows.Tables("Firms").DefaultView
+    End Sub
+
+    ''' <summary>A grid's rows as the save hands them on: a row a line, its cells split by tabs.</summary>
+    Private Shared Function GridRows(loGrid As DevExpress.XtraGrid.GridControl) As String
+        Dim loRows = TryCast(loGrid.DataSource, DataView)
+        If loRows Is Nothing Then Return ""
+        Return String.Join(vbLf, loRows.Cast(Of DataRowView)().Select(Function(r) String.Join(vbTab, r.Row.ItemArray.Select(Function(v) v.ToString().Trim()))))
     End Function
 End Class

@@ -288,6 +288,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim colIndex = If(_focusedColumn IsNot Nothing, Dgv.Columns.Cast(Of DataGridViewColumn).FirstOrDefault(Function(c) c.Tag Is _focusedColumn)?.Index, Nothing)
                 Dgv.CurrentCell = Dgv(If(colIndex, Dgv.FirstDisplayedCell?.ColumnIndex).GetValueOrDefault(0), _focused)
             Catch ex As InvalidOperationException
+            Catch ex As ArgumentOutOfRangeException
+                ' Mono's grid of a page not shown yet may not hold a row just added to its list.
             Finally
                 _syncing = False
             End Try

@@ -137,7 +137,30 @@ Public Class ClientMasterTests
         Return Field(Of Control)(screen, tab, name)
     End Function
 
-    ''' <summary>Ctrl+N, the client code and fields on each tab (general, KRA, FATCA, L&amp;D, CDSL, NSDL), Ctrl+S: the messages shown.</summary>
+    ''' <summary>A grid of one of the tabs (its view).</summary>
+    Private Shared Function Grid(screen As Form, tab As String, name As String) As DevExpress.XtraGrid.Views.Grid.GridView
+        Return Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(Member(Of Control)(screen, tab), name)
+    End Function
+
+    ''' <summary>Enters a row on a tab's grid as the user does: its new row, then its cells (field, value, ...).</summary>
+    Private Shared Sub AddRow(screen As Form, tab As String, view As String, ParamArray cells As String())
+        Dim rows = Grid(screen, tab, view)
+        Assert.True(rows.OptionsBehavior.Editable)
+        rows.AddNewRow()
+        For i = 0 To cells.Length - 1 Step 2
+            rows.SetRowCellValue(rows.FocusedRowHandle, cells(i), cells(i + 1))
+        Next
+        rows.UpdateCurrentRow()
+    End Sub
+
+    ''' <summary>The rows of a tab's grid, their cells of these fields split by "/".</summary>
+    Private Shared Function Rows(screen As Form, tab As String, view As String, ParamArray fields As String()) As String()
+        Dim shown = Grid(screen, tab, view)
+        Return Enumerable.Range(0, shown.RowCount).Select(Function(r) String.Join("/", fields.Select(Function(f) shown.GetRowCellValue(r, f)))).ToArray()
+    End Function
+
+    ''' <summary>Ctrl+N, the client code and fields on each tab (general, KRA, FATCA, L&amp;D with two segments and a
+    ''' brokerage scheme, CDSL, NSDL, two other firms on the multi-firm tab), Ctrl+S: the messages shown.</summary>
     Private Shared Function EnterNewClient(screen As Form, code As String) As List(Of String)
         Press(screen, Keys.Control Or Keys.N)
         Member(Of Control)(screen, "ctxtClientCode").Text = code
@@ -152,6 +175,11 @@ Public Class ClientMasterTests
         Field(screen, "loUsrLDDetails", "ctxtldowncode").Text = code
         Field(screen, "loUsrCDSLDetails", "ctxtcdslboid").Text = "1201090000000022"
         Field(screen, "loUsrNSDLDetails", "ctxtnsdlbranch").Text = "NB22"
+        AddRow(screen, "loUsrLDDetails", "grVwldsegmentinformation", "Exchange", "NSE", "Segment", "CAPITAL MARKET", "Status", "A")
+        AddRow(screen, "loUsrLDDetails", "grVwldsegmentinformation", "Exchange", "BSE", "Segment", "DERIVATIVES", "Status", "A")
+        AddRow(screen, "loUsrLDDetails", "grvwldjobbingbrokerage", "vc_exchange", "NSE", "CJOBBINGBROKCODE", "JB22")
+        AddRow(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "F22", "CTXTMFBROKERCODE", code)
+        AddRow(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "F23", "CTXTMFBROKERCODE", code & "B")
         Return Press(screen, Keys.Control Or Keys.S)
     End Function
 
@@ -164,7 +192,7 @@ Public Class ClientMasterTests
     End Sub
 
     ''' <summary>A new client entered on every tab is saved (Ctrl+N, Ctrl+S), and found again through the client
-    ''' browse list (Ctrl+E), which shows it on every tab.</summary>
+    ''' browse list (Ctrl+E), which shows it on every tab, its segment, brokerage and multi-firm grids' rows too.</summary>
     <Fact>
     Public Sub NewClientIsSavedAndFoundAgain()
         LogIn()
@@ -185,6 +213,12 @@ Public Class ClientMasterTests
             Assert.Equal("BR22", Field(screen, "loUsrLDDetails", "ctxtldbranchcode").Text)
             Assert.Equal("1201090000000022", Field(screen, "loUsrCDSLDetails", "ctxtcdslboid").Text)
             Assert.Equal("NB22", Field(screen, "loUsrNSDLDetails", "ctxtnsdlbranch").Text)
+            Assert.Equal({"NSE/CAPITAL MARKET/A", "BSE/DERIVATIVES/A"}, Rows(screen, "loUsrLDDetails", "grVwldsegmentinformation", "Exchange", "Segment", "Status"))
+            Assert.Equal({"NSE/JB22"}, Rows(screen, "loUsrLDDetails", "grvwldjobbingbrokerage", "vc_exchange", "CJOBBINGBROKCODE"))
+            Assert.Equal({"F22/T22NEW", "F23/T22NEWB"}, Rows(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "CTXTMFBROKERCODE"))
+            ' Escape leaves the client and empties its grids.
+            Press(screen, Keys.Escape)
+            Assert.Empty(Rows(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME"))
         Finally
             Close(screen, menu)
             DeleteTestClients()
@@ -204,11 +238,13 @@ Public Class ClientMasterTests
             Assert.Equal({"Browse : Client Master"}, Press(screen, Keys.Control Or Keys.E, "T22MOD"))
             Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text = "9811111122"
             Field(screen, "loUsrLDDetails", "ctxtldbranchcode").Text = "BR23"
+            AddRow(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "F24", "CTXTMFBROKERCODE", "T22MODC")
             Assert.Equal({"Client T22MOD Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
             Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text = ""
             Press(screen, Keys.Control Or Keys.E, "T22MOD")
             Assert.Equal("9811111122", Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text)
             Assert.Equal("BR23", Field(screen, "loUsrLDDetails", "ctxtldbranchcode").Text)
+            Assert.Equal(3, Grid(screen, "loUsrMultiFirm", "grVwMultifirmDetails").RowCount)
             ' Escape leaves the change and clears the tabs.
             Press(screen, Keys.Escape)
             Assert.Equal("", Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text)
@@ -383,9 +419,10 @@ Public Class ClientMasterTests
                     Close(screen, menu)
                 End Try
             Finally
-                loginType.SetValue(Nothing, 0)
-                DeleteTestClients()
                 If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
+                loginType.SetValue(Nothing, 0)
+                LogIn()
+                DeleteTestClients()
             End Try
         End Using
     End Sub
