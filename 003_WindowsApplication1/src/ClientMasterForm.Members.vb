@@ -186,9 +186,9 @@ Friend NotInheritable Class clsStockHolding
 End Class
 
 ' The tabs' fields and handlers the load names and no built piece declares. The fields are those of the waiting pieces
-' UsrLDDetails.29 (grvwldjobbingbrokerage) and UsrNSDLDetails.2 (the penny-drop layout items), made here so the load
-' can set them. The handlers the load runs at once are in no file, and set up nothing here: the controls most of them
-' name (lblCurrencies, leldbanktype, cmbAssetTypeDetails, ccbUsercode, grVwReliGuardianDet) are in no file either, and
+' UsrLDDetails.29 (grvwldjobbingbrokerage), UsrLDDetails.2 (grvwldnmguardian, which FrmClientMaster_New.26 reads) and
+' UsrNSDLDetails.2 (the penny-drop layout items), made here so the load can set them. The handlers the load runs at
+' once are in no file, and set up nothing here: the controls most of them name (lblCurrencies, leldbanktype, cmbAssetTypeDetails, ccbUsercode, grVwReliGuardianDet) are in no file either, and
 ' leldmobilefamily_HandleCreated and leldEmailFamily_HandleCreated are UsrLDDetails.74's, which waits with the other
 ' program's globals it reads: when those pieces come in, these go.
 Partial Public Class UsrLDDetails
@@ -199,6 +199,7 @@ Partial Public Class UsrLDDetails
     Friend WithEvents grvwextrabrokerage As New DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents grVwldsubbrk1and2 As New DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents grVwldsubbrk3and4 As New DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grvwldnmguardian As New DevExpress.XtraGrid.Views.Grid.GridView
     Public Sub lblCurrenciesSetText_Click(sender As Object, e As EventArgs)
     End Sub
     Public Sub grVwldbankdetails_MouseClick(sender As Object, e As EventArgs)

@@ -189,7 +189,7 @@ Module ModBranchDataCall
         Dim loZipFileOpClient As ZipFileOperation_Client
 
         CheckCommunicationStatus()
-        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, EncryptedQueries(pTempTables), pcErrMessage, BranchConnString)
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, ServiceParameters(p_Parameter), p_CalledFrom, EncryptedQueries(pTempTables), pcErrMessage, BranchConnString)
 
         ' Codes 99, 97, 96 and 95 all carry a result to unpack. Any other code returns Nothing.
         If pcErrMessage.ToString.Substring(0, 2) = "99" Or pcErrMessage.ToString.Substring(0, 2) = "97" Or pcErrMessage.ToString.Substring(0, 2) = "96" Or pcErrMessage.ToString.Substring(0, 2) = "95" Then
