@@ -1,0 +1,42 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The client master's other tabs (CDSL, NSDL, KRA, FATCA, special, stock holding, Dalvezo, NORBENO, JV) as frmMenu
+' opens the screen for the seeded user after the HO login, against the local database (db/start.sh).
+Partial Public Class ClientMasterTests
+    ''' <summary>The settings of the program the client master was written for (ClientMasterFormGlobals).</summary>
+    Private Shared Function Setting(name As String) As Reflection.FieldInfo
+        Return Program.GetType("WindowsApplication1.ClientMasterFormGlobals").GetField(name, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+    End Function
+
+    ''' <summary>The hidden tabs show for the entity the load (FrmClientMaster_New.7) sets the screen up for
+    ''' (gstrlegal(16)): NORBENO its page, SYDALIA the UTI page with the special details, NS the Dalvezo page, UAT the
+    ''' stock holding page; the JV page shows for journal transactions (gstrtranstype). Other pages stay hidden.</summary>
+    <Theory>
+    <InlineData("NORBENO", "", "tabpageNORBENODetails", "loUsrNORBENODetails")>
+    <InlineData("SYDALIA", "", "tabpageUTIDetails", "loUsrSpecDetails")>
+    <InlineData("NS", "", "tbpagDalvezoSpecific", "loUsrDalveZoDet")>
+    <InlineData("UAT", "", "tbpagStkHoldPg", "loUsrStockHolding")>
+    <InlineData("", "Journal", "tabpageVELNEDEXDetails", "loUsrJVDetails")>
+    Public Sub HiddenTabShowsForItsEntity(entity As String, transaction As String, page As String, tab As String)
+        Dim legal = CType(Setting("gstrlegal").GetValue(Nothing), String())
+        legal(16) = entity
+        Setting("gstrtranstype").SetValue(Nothing, transaction)
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Dim pages = {"tabpageNORBENODetails", "tabpageUTIDetails", "tbpagDalvezoSpecific", "tbpagStkHoldPg", "tabpageVELNEDEXDetails"}
+            For Each name In pages
+                Assert.Equal(name = page, Member(Of DevExpress.XtraTab.XtraTabPage)(screen, name).PageVisible)
+            Next
+            Assert.Same(Member(Of Control)(screen, page), Member(Of Control)(screen, tab).Parent)
+        Finally
+            Close(screen, menu)
+            legal(16) = ""
+            Setting("gstrtranstype").SetValue(Nothing, "")
+        End Try
+    End Sub
+End Class
