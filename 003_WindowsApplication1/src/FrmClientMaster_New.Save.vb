@@ -70,6 +70,7 @@ Partial Public Class FrmClientMaster_New
         Dim lcResult As String = CStr(LD_ExecProcedure("ZENSATRO.sp_saveclientmaster", loFields, gcUserId, gcUserPass, gcDataString(0), 1))
         XtraMessageBox.Show(lcResult.Substring(2), Me.Text, MessageBoxButtons.OK)
         If lcResult.StartsWith("99") Then
+            SaveTabFields()
             mstrOpenMode = ""
             ctxtClientCode.Enabled = False
         Else
@@ -121,6 +122,7 @@ Partial Public Class FrmClientMaster_New
         Dim loFields As New ArrayList From {"ocurclient¥O¥R¥", "icclientcode¥I¥C¥" & loBrowse.pcBrowRetString, "oresult¥O¥C¥"}
         Dim ldtClient = TryCast(LD_ExecProcedure("ZENSATRO.sp_clientmasterrecord", loFields, gcUserId, gcUserPass, gcDataString(0), 3), DataTable)
         If ldtClient Is Nothing OrElse ldtClient.Rows.Count = 0 Then Return False
+        ShowTabFields(loBrowse.pcBrowRetString)
         With ldtClient.Rows(0)
             ctxtClientCode.Text = .Item("cclientcode").ToString()
             ctxtclientname.Text = .Item("cclientname").ToString()

@@ -39,4 +39,45 @@ Partial Public Class ClientMasterTests
             Setting("gstrtranstype").SetValue(Nothing, "")
         End Try
     End Sub
+
+    ''' <summary>A client's fields on the other tabs that show (CDSL, NSDL, KRA, FATCA, and for a journal transaction
+    ''' of the NS entity the JV and Dalvezo tabs), filled as it is changed, are kept by the save (Ctrl+S) and shown again
+    ''' when the client is found (Ctrl+E).</summary>
+    <Fact>
+    Public Sub OtherTabsFieldsAreSavedAndFoundAgain()
+        Dim tabFields = {("loUsrCDSLDetails", "ctxtcdslforeignzip"), ("loUsrNSDLDetails", "ctxtnsdlaltemailid"),
+                         ("loUsrKRADetails", "ctxtfhkraposcode"), ("loUsrFATCADet", "ctxtFatcaSHPlaceofBirth"),
+                         ("loUsrDalveZoDet", "cTxtRgOtherSubBrok"), ("loUsrJVDetails", "ntxtJrgjvAmt")}
+        Dim legal = CType(Setting("gstrlegal").GetValue(Nothing), String())
+        legal(16) = "NS"
+        Setting("gstrtranstype").SetValue(Nothing, "Journal")
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Assert.Equal({"Client T22TAB Saved Successfully"}, EnterNewClient(screen, "T22TAB"))
+            Press(screen, Keys.Control Or Keys.E, "T22TAB")
+            For Each tf In tabFields
+                Field(screen, tf.Item1, tf.Item2).Text = "V " & tf.Item2
+            Next
+            Assert.Equal({"Client T22TAB Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            Press(screen, Keys.Control Or Keys.N)
+            Press(screen, Keys.Escape)
+            Assert.Equal("", Field(screen, "loUsrDalveZoDet", "cTxtRgOtherSubBrok").Text)
+            Press(screen, Keys.Control Or Keys.E, "T22TAB")
+            For Each tf In tabFields
+                Assert.Equal("V " & tf.Item2, Field(screen, tf.Item1, tf.Item2).Text)
+            Next
+            Assert.Equal("NB22", Field(screen, "loUsrNSDLDetails", "ctxtnsdlbranch").Text)
+        Finally
+            Close(screen, menu)
+            legal(16) = ""
+            Setting("gstrtranstype").SetValue(Nothing, "")
+            DeleteTestClients()
+            Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
+                Invoke(Nothing, {"delete from tblclmasttabfields where cclientcode like 'T22%'"})
+        End Try
+    End Sub
 End Class

@@ -1,0 +1,32 @@
+-- Client master, its other tabs (CDSL, NSDL, KRA, FATCA, special, stock holding, Dalvezo, NORBENO, JV): the fields
+-- each tab shows, kept by the client master's save beside the client's main fields (db/122_client_master.sql), and
+-- given back when the client is found again.
+
+-- One field of one tab of a client: the tab's user control and the field's control by name, with its value.
+CREATE TABLE zensatro.tblclmasttabfields (
+    cclientcode varchar(20),
+    ctab varchar(40),
+    cfield varchar(60),
+    cvalue varchar(500)
+);
+
+-- Keeps a tab's fields for the client: its earlier ones go, then one row per "name=value" line of icfields.
+CREATE PROCEDURE zensatro.sp_saveclientmastertab(OUT oresult varchar, icclientcode varchar, ictab varchar, icfields varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+BEGIN
+  DELETE FROM zensatro.tblclmasttabfields WHERE upper(cclientcode) = upper(icclientcode) AND ctab = ictab;
+  INSERT INTO zensatro.tblclmasttabfields (cclientcode, ctab, cfield, cvalue)
+    SELECT icclientcode, ictab, split_part(f, '=', 1), substr(f, strpos(f, '=') + 1)
+    FROM regexp_split_to_table(coalesce(icfields, ''), E'\n') AS f
+    WHERE strpos(f, '=') > 1;
+  oresult := '99' || ictab || ' Saved';
+END $$;
+
+-- The fields of every tab kept for the client.
+CREATE PROCEDURE zensatro.sp_clientmastertabs(OUT ocurtabs refcursor, icclientcode varchar, OUT oresult varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  OPEN ocurtabs FOR
+    SELECT ctab, cfield, cvalue FROM zensatro.tblclmasttabfields WHERE upper(cclientcode) = upper(icclientcode);
+  oresult := '99~';
+END $$;
