@@ -157,8 +157,9 @@ BEGIN
   oresult := '99Client ' || icclientcode || ' Deleted Successfully';
 END $$;
 
--- The client of this code as the client master shows it on its tabs (its Edit and Delete find it).
-CREATE PROCEDURE zensatro.sp_clientmasterrecord(OUT ocurclient refcursor, icclientcode varchar, OUT oresult varchar)
+-- The client of this code as the client master shows it on its tabs (its Edit and Delete find it); its status
+-- first, OK, as the service's cursor call (ExecuteProcedureTemp) reads it on a Branch login.
+CREATE PROCEDURE zensatro.sp_clientmasterrecord(OUT oresult varchar, icclientcode varchar, OUT ocurclient refcursor)
 LANGUAGE plpgsql AS $$
 BEGIN
   OPEN ocurclient FOR
@@ -171,5 +172,5 @@ BEGIN
     LEFT JOIN zensatro.tblcdslcldetails c ON c.ncommonclientnumber = m.ncommonclientnumber
     LEFT JOIN zensatro.tblnsdlcldetails n ON n.ncommonclientnumber = m.ncommonclientnumber
     WHERE m.cclientcode = icclientcode;
-  oresult := '99~';
+  oresult := 'OK';
 END $$;

@@ -22,11 +22,11 @@ BEGIN
   oresult := '99' || ictab || ' Saved';
 END $$;
 
--- The fields of every tab kept for the client.
-CREATE PROCEDURE zensatro.sp_clientmastertabs(OUT ocurtabs refcursor, icclientcode varchar, OUT oresult varchar)
+-- The fields of every tab kept for the client, its status first (OK), as the service's cursor call reads it.
+CREATE PROCEDURE zensatro.sp_clientmastertabs(OUT oresult varchar, icclientcode varchar, OUT ocurtabs refcursor)
 LANGUAGE plpgsql AS $$
 BEGIN
   OPEN ocurtabs FOR
     SELECT ctab, cfield, cvalue FROM zensatro.tblclmasttabfields WHERE upper(cclientcode) = upper(icclientcode);
-  oresult := '99~';
+  oresult := 'OK';
 END $$;

@@ -119,7 +119,7 @@ Partial Public Class FrmClientMaster_New
         End With
         If loBrowse.pcBrowRetString = "" Then Return False
         ESCfee()
-        Dim loFields As New ArrayList From {"ocurclient¥O¥R¥", "icclientcode¥I¥C¥" & loBrowse.pcBrowRetString, "oresult¥O¥C¥"}
+        Dim loFields As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & loBrowse.pcBrowRetString, "ocurclient¥O¥R¥"}
         Dim ldtClient = TryCast(LD_ExecProcedure("ZENSATRO.sp_clientmasterrecord", loFields, gcUserId, gcUserPass, gcDataString(0), 3), DataTable)
         If ldtClient Is Nothing OrElse ldtClient.Rows.Count = 0 Then Return False
         ShowTabFields(loBrowse.pcBrowRetString)

@@ -34,7 +34,7 @@ Partial Public Class FrmClientMaster_New
 
     ''' <summary>Shows the fields kept on each tab for the client found.</summary>
     Private Sub ShowTabFields(pcClientCode As String)
-        Dim loFields As New ArrayList From {"ocurtabs¥O¥R¥", "icclientcode¥I¥C¥" & pcClientCode, "oresult¥O¥C¥"}
+        Dim loFields As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & pcClientCode, "ocurtabs¥O¥R¥"}
         Dim ldtFields = TryCast(LD_ExecProcedure("ZENSATRO.sp_clientmastertabs", loFields, gcUserId, gcUserPass, gcDataString(0), 3), DataTable)
         If ldtFields Is Nothing Then Exit Sub
         For Each loTab In KeptTabs()

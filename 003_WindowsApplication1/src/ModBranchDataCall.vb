@@ -162,7 +162,16 @@ Module ModBranchDataCall
         Return New ArrayList(paQueries.Cast(Of String).Select(Function(s) CommonCryptoEngine.EncryptSql(s.Replace("¥", "|"))).ToList())
     End Function
 
-    Friend Function Branch_LD_ExecProcedure(p_SPName As String, p_Parameter As ArrayList, p_CalledFrom As Long) As String
+    ''' <summary>
+    ''' The procedure's answer through the service; for a call that reads its cursor (3, as the HO path gives the
+    ''' cursor's rows), the rows of the service's ExecuteProcedureTemp in that mode (its status first, "OK"), as its
+    ''' ExecuteProcedure answers text only.
+    ''' </summary>
+    Friend Function Branch_LD_ExecProcedure(p_SPName As String, p_Parameter As ArrayList, p_CalledFrom As Long) As Object
+        If p_CalledFrom = 3 Then
+            Dim ldsRows As DataSet = Branch_LD_ExecProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, New ArrayList, "")
+            Return If(ldsRows Is Nothing OrElse ldsRows.Tables.Count = 0, Nothing, ldsRows.Tables(0))
+        End If
         CheckCommunicationStatus()
         Return ServiceEndpoint.CCMServiceClient.ExecuteProcedure(p_SPName, ServiceParameters(p_Parameter), p_CalledFrom, BranchConnString)
     End Function
@@ -189,10 +198,11 @@ Module ModBranchDataCall
         Dim loZipFileOpClient As ZipFileOperation_Client
 
         CheckCommunicationStatus()
-        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, EncryptedQueries(pTempTables), pcErrMessage, BranchConnString)
+        loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, ServiceParameters(p_Parameter), p_CalledFrom, EncryptedQueries(pTempTables), pcErrMessage, BranchConnString)
 
-        ' Codes 99, 97, 96 and 95 all carry a result to unpack. Any other code returns Nothing.
-        If pcErrMessage.ToString.Substring(0, 2) = "99" Or pcErrMessage.ToString.Substring(0, 2) = "97" Or pcErrMessage.ToString.Substring(0, 2) = "96" Or pcErrMessage.ToString.Substring(0, 2) = "95" Then
+        ' Codes 99, 97, 96 and 95 all carry a result to unpack, as does the OK of the service's status. Any other code
+        ' returns Nothing.
+        If pcErrMessage.ToString.Substring(0, 2) = "OK" Or pcErrMessage.ToString.Substring(0, 2) = "99" Or pcErrMessage.ToString.Substring(0, 2) = "97" Or pcErrMessage.ToString.Substring(0, 2) = "96" Or pcErrMessage.ToString.Substring(0, 2) = "95" Then
             loZipFileOpClient = New ZipFileOperation_Client()
             Try
                 ldsTemp = loZipFileOpClient.ZipFileAsDataSet(loZipFileDetail)

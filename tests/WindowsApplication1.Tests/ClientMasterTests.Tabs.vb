@@ -80,4 +80,45 @@ Partial Public Class ClientMasterTests
                 Invoke(Nothing, {"delete from tblclmasttabfields where cclientcode like 'T22%'"})
         End Try
     End Sub
+
+    ''' <summary>On a Branch login (through the service's host) a client saved with a field on another tab is found
+    ''' again through the browse list (Ctrl+E): its record and its tabs' fields come as the rows of the service's
+    ''' cursor call (ExecuteProcedureTemp).</summary>
+    <Fact>
+    Public Sub BranchLoginFindsTheSavedClientWithItsTabs()
+        Dim loginType = Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
+        Using loHost = BranchLoginTests.StartedHost()
+            Dim menu As WindowsApplication1.frmMenu = Nothing
+            Dim screen As Form = Nothing
+            Try
+                Using login As New WindowsApplication1.frmLogin()
+                    Dim ok As Boolean
+                    LoginTests.Answering(Sub()
+                                             ok = login.OnLoginLoad()
+                                             loginType.SetValue(Nothing, 1)
+                                             ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                         End Sub)
+                    Assert.True(ok)
+                End Using
+                menu = New WindowsApplication1.frmMenu()
+                Dim shown As List(Of String) = Nothing
+                screen = OpenFromMenu(menu, "MastInfo", shown)
+                Assert.Equal({"Client T22BRF Saved Successfully"}, EnterNewClient(screen, "T22BRF"))
+                Assert.Equal({"Browse : Client Master"}, Press(screen, Keys.Control Or Keys.E, "T22BRF"))
+                Assert.Equal("MEERA IYER", Member(Of Control)(screen, "ctxtclientname").Text)
+                Field(screen, "loUsrKRADetails", "ctxtfhkraposcode").Text = "POS22"
+                Assert.Equal({"Client T22BRF Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+                Press(screen, Keys.Control Or Keys.N)
+                Press(screen, Keys.Escape)
+                Press(screen, Keys.Control Or Keys.E, "T22BRF")
+                Assert.Equal("T22BRF", Member(Of Control)(screen, "ctxtClientCode").Text)
+                Assert.Equal("POS22", Field(screen, "loUsrKRADetails", "ctxtfhkraposcode").Text)
+            Finally
+                If menu IsNot Nothing Then Close(screen, menu)
+                loginType.SetValue(Nothing, 0)
+                If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
+                DeleteTestClients()
+            End Try
+        End Using
+    End Sub
 End Class
