@@ -30,3 +30,9 @@ BEGIN
     SELECT ctab, cfield, cvalue FROM zensatro.tblclmasttabfields WHERE upper(cclientcode) = upper(icclientcode);
   oresult := 'OK';
 END $$;
+
+-- The other program's code lists the FATCA tab's look-ups read (UsrFATCADet.9): FATCA status and entity, by list id.
+CREATE TABLE zensatro.cfmaster (id varchar(30), code1 varchar(20), desc1 varchar(100), recid numeric, defaultnat varchar(1));
+INSERT INTO zensatro.cfmaster (id, code1, desc1, recid) VALUES
+  ('CC_FATCA_STATUS', 'US', 'US Person', 1), ('CC_FATCA_STATUS', 'NUS', 'Non US Person', 2),
+  ('CC_FATCA_ENTITY', 'FI', 'Financial Institution', 1), ('CC_FATCA_ENTITY', 'NFE', 'Non Financial Entity', 2);

@@ -121,4 +121,30 @@ Partial Public Class ClientMasterTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>The FATCA tab's status and entity look-ups (UsrFATCADet.9) fill their lists from the code lists
+    ''' (cfmaster) as the tab comes up: the status shows its code and keeps its description, the entity its description.</summary>
+    <Fact>
+    Public Sub FatcaTabLooksUpStatusAndEntity()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            LoginTests.Answering(Sub()
+                                     Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "TabControl").SelectedTabPage = Member(Of DevExpress.XtraTab.XtraTabPage)(screen, "tbpagFatcaDetails")
+                                     Application.DoEvents()
+                                 End Sub)
+            Dim status = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrFATCADet", "leFatcaStatus")
+            Dim rows = CType(status.Properties.DataSource, DataView)
+            Assert.Equal({"US", "NUS"}, rows.Cast(Of DataRowView)().Select(Function(r) r("CODE1").ToString()))
+            Assert.Equal(("CODE1", "DESC1"), (status.Properties.DisplayMember, status.Properties.ValueMember))
+            Dim entity = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrFATCADet", "leFatcaEntity")
+            Assert.Equal(2, CType(entity.Properties.DataSource, DataView).Count)
+            entity.EditValue = "Non Financial Entity"
+            Assert.Equal("Non Financial Entity", entity.Text)
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
 End Class
