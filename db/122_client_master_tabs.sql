@@ -36,3 +36,9 @@ CREATE TABLE zensatro.cfmaster (id varchar(30), code1 varchar(20), desc1 varchar
 INSERT INTO zensatro.cfmaster (id, code1, desc1, recid) VALUES
   ('CC_FATCA_STATUS', 'US', 'US Person', 1), ('CC_FATCA_STATUS', 'NUS', 'Non US Person', 2),
   ('CC_FATCA_ENTITY', 'FI', 'Financial Institution', 1), ('CC_FATCA_ENTITY', 'NFE', 'Non Financial Entity', 2);
+
+-- The reporting lists of the FATCA tab's exchange and FFI flag look-ups (UsrFATCADet.3).
+CREATE TABLE zensatro.exchangelistreporting (kode varchar(10), deskripsi varchar(100), ljk_code varchar(10));
+INSERT INTO zensatro.exchangelistreporting (kode, deskripsi, ljk_code) VALUES ('NSE', 'National Stock Exchange', 'L1'), ('BSE', 'Bombay Stock Exchange', 'L2');
+CREATE TABLE zensatro.ffiflagreporting (kode varchar(10), deskripsi varchar(100));
+INSERT INTO zensatro.ffiflagreporting (kode, deskripsi) VALUES ('Y', 'FFI'), ('N', 'Not FFI');

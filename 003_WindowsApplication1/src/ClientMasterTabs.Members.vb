@@ -18,3 +18,19 @@ Friend NotInheritable Class clsCore
         Return If(LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), pcError), New DataTable)
     End Function
 End Class
+
+''' <summary>The other program's data-scope settings that the FATCA tab's exchange and FFI flag look-ups
+''' (UsrFATCADet.3) pass: an Oracle database, its queries unscoped (scopeMode 0), over this program's own connection.</summary>
+Friend Module ClientMasterFatcaScope
+    Friend dbtipe As String = "ORACLE"
+    Friend scopeMode As Integer
+    Friend scopeId As String = ""
+    Friend db01 As String = ""
+    Friend db02 As String = ""
+    Friend dbUser As String() = {""}
+
+    ''' <summary>The query's rows through this program's LD_DataTable; a query that fails gives its error in pcError and no rows.</summary>
+    Friend Function GetDTRowScope(ByVal pcSql As String, ByVal pcDb1 As String, ByVal pcDb2 As String, ByVal pcUser As String, ByRef pcError As String, ByVal pnScope As Integer) As DataTable
+        Return clsCore.GetDataTable(pcSql, pcDb1, pcDb2, pcUser, pcError, pnScope)
+    End Function
+End Module

@@ -122,8 +122,9 @@ Partial Public Class ClientMasterTests
         End Using
     End Sub
 
-    ''' <summary>The FATCA tab's status and entity look-ups (UsrFATCADet.9) fill their lists from the code lists
-    ''' (cfmaster) as the tab comes up: the status shows its code and keeps its description, the entity its description.</summary>
+    ''' <summary>The FATCA tab's look-ups fill their lists as the tab comes up: status and entity (UsrFATCADet.9) from the
+    ''' code lists (cfmaster), the status showing its code and keeping its description, the entity its description;
+    ''' exchange and FFI flag (UsrFATCADet.3) from their reporting lists.</summary>
     <Fact>
     Public Sub FatcaTabLooksUpStatusAndEntity()
         LogIn()
@@ -143,6 +144,11 @@ Partial Public Class ClientMasterTests
             Assert.Equal(2, CType(entity.Properties.DataSource, DataView).Count)
             entity.EditValue = "Non Financial Entity"
             Assert.Equal("Non Financial Entity", entity.Text)
+            ' The exchange list (UsrFATCADet.3) keeps the code and shows it with its description.
+            Dim exchange = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrFATCADet", "leFatcaExchangeList")
+            exchange.EditValue = "BSE"
+            Assert.Equal("BSE-Bombay Stock Exchange", exchange.Text)
+            Assert.Equal(2, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrFATCADet", "leFatcaFFIFlag").Properties.DataSource, DataView).Count)
         Finally
             Close(screen, menu)
         End Try
