@@ -123,3 +123,88 @@ CREATE TABLE zensatro.tblccmchargesmaster (cchargecode varchar(4000), cdescripti
 CREATE TABLE zensatro.tblccmclscmast (cscripcode varchar(4000), cclicode varchar(4000), cstatus varchar(1),
     cfirmnumber varchar(4000));
 INSERT INTO zensatro.tblccmbrokmast (cbrokcode, cbrokname, cstatus, cfirmnumber) VALUES ('NB2401', 'NORMAL SLAB 24', 'I', 'F01');
+
+-- The saves of these screens write a CSV file, send it by FTP into the database's import folder (icfiledir, the
+-- parameters' output folder) and hand its name to their procedure, which reads it there (zensatro.read_import_file,
+-- db/121). Results are "99" and a message when done, another code and the reason otherwise.
+
+-- Client fees modification: the client's NSDL or CDSL fee periods (icoption) become the lines of the file (fee code,
+-- from date, to date; dates dd/mm/yyyy, with the time the grid gives them). Transmit (ictransmit Y) saves them the same way.
+CREATE PROCEDURE zensatro.sp_feesmodification(OUT oresult varchar, icuact varchar, incommonclientnumber varchar,
+    icfilename varchar, icfiledir varchar, icoption varchar, ictransmit varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lctable varchar := CASE upper(icoption) WHEN 'NSDL' THEN 'tblnsdlclfess' WHEN 'CDSL' THEN 'tblcdslclfess' END;
+    r text[];
+BEGIN
+  IF lctable IS NULL THEN oresult := '98 Unknown depository ' || coalesce(icoption, ''); RETURN; END IF;
+  EXECUTE format('DELETE FROM zensatro.%I WHERE ncommonclientnumber = $1', lctable) USING incommonclientnumber::numeric;
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
+    CONTINUE WHEN coalesce(btrim(r[1]), '') = '';
+    EXECUTE format('INSERT INTO zensatro.%I (ncommonclientnumber, cfeesmaincode, dfromdate, dtodate) VALUES ($1, $2, $3, $4)', lctable)
+      USING incommonclientnumber::numeric, btrim(r[1]), to_date(split_part(btrim(r[2]), ' ', 1), 'DD/MM/YYYY'),
+            to_date(split_part(btrim(r[3]), ' ', 1), 'DD/MM/YYYY');
+  END LOOP;
+  oresult := '99 ' || upper(icoption) || CASE WHEN ictransmit = 'Y' THEN ' Fees Transmitted Successfully' ELSE ' Fees Saved Successfully' END;
+END $$;
+
+-- Modified brokerage client verification and transmission: each line (own code, name, verify 1/0, firm, common
+-- client number, reject 1/0) verifies (V) a waiting client's brokerage master, or transmits (T) a verified one;
+-- a rejected one is marked R.
+CREATE PROCEDURE zensatro.sp_ldclbrokerageverify(OUT oresult varchar, icuact varchar, icverifier varchar,
+    icoption varchar, icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[]; n integer := 0;
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
+    CONTINUE WHEN coalesce(btrim(r[3]), '0') <> '1' AND coalesce(btrim(r[6]), '0') <> '1';
+    UPDATE zensatro.tblldbrokclmast SET cstatus = CASE WHEN btrim(r[3]) = '1' THEN 'V' ELSE 'R' END,
+        cchecker = upper(icverifier), dverifydate = localtimestamp
+    WHERE cldowncode = btrim(r[1]) AND cfirmnumber = btrim(r[4]) AND cstatus = 'I';
+    n := n + 1;
+  END LOOP;
+  oresult := '99' || n || ' Record(s) Verified Successfully';
+END $$;
+CREATE PROCEDURE zensatro.sp_ldclbrokeragetransmit(OUT oresult varchar, icuact varchar, icverifier varchar,
+    icoption varchar, icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[]; n integer := 0;
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
+    CONTINUE WHEN coalesce(btrim(r[3]), '0') <> '1' AND coalesce(btrim(r[6]), '0') <> '1';
+    UPDATE zensatro.tblldbrokclmast SET cstatus = CASE WHEN btrim(r[3]) = '1' THEN 'T' ELSE 'R' END,
+        dtransmitdate = localtimestamp
+    WHERE cldowncode = btrim(r[1]) AND cfirmnumber = btrim(r[4]) AND cstatus = 'V';
+    n := n + 1;
+  END LOOP;
+  oresult := '99' || n || ' Record(s) Transmitted Successfully';
+END $$;
+-- Two more clients for the saves: one waiting for verification, one verified and waiting for transmission.
+INSERT INTO zensatro.tblldbrokclmast (cldowncode, cfirmnumber, cldintcode, cstatus, cmaker, cclientname,
+    ncommonclientnumber, dmodifieddate, dverifydate) VALUES
+('OWN2404', 'F01', 'UCC2404', 'I', 'CCMADMIN', 'ANIL DESAI', 2404, current_date, NULL),
+('OWN2405', 'F01', 'UCC2405', 'V', 'CCMADMIN', 'KAVITA JOSHI', 2405, current_date, current_date);
+
+-- Brokerage slab verify: each line (code, name, verify 1/0, status, client code, firm, reject 1/0) verifies (V) or
+-- rejects (R) a waiting code of the brokerage type chosen (icoption, the screen's list).
+CREATE PROCEDURE zensatro.sp_brokerageverify(OUT oresult varchar, icuact varchar, icverifier varchar,
+    icoption varchar, icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[]; n integer := 0;
+    lctable varchar; lccode varchar := 'cbrokcode';
+BEGIN
+  lctable := CASE icoption WHEN 'Normal Brokerage' THEN 'tblccmbrokmast' WHEN 'Delivery Brokerage' THEN 'tblccmdelivery'
+      WHEN 'Consolidated Scrip Brokerage' THEN 'tblccmscripconsbrok' WHEN 'Client Scrip Brokerage' THEN 'tblccmclscmast'
+      WHEN 'Option Writer Brokerage' THEN 'tblccmfowritmast' WHEN 'Extra Charges Master' THEN 'tblccmchargesmaster'
+      WHEN 'Turn Over Brokerage' THEN 'tblccmturnmast' WHEN 'Terminal Brokerage' THEN 'tblccmtermbrokmast'
+      WHEN 'Carry Forward Brokerage' THEN 'tblccmcarryfwdbrokmast' END;
+  IF lctable IS NULL THEN oresult := '98Unknown brokerage type ' || coalesce(icoption, ''); RETURN; END IF;
+  IF lctable = 'tblccmclscmast' THEN lccode := 'cscripcode'; ELSIF lctable = 'tblccmchargesmaster' THEN lccode := 'cchargecode'; END IF;
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
+    CONTINUE WHEN coalesce(btrim(r[3]), '0') <> '1' AND coalesce(btrim(r[7]), '0') <> '1';
+    EXECUTE format('UPDATE zensatro.%I SET cstatus = $1 WHERE %I = $2 AND cfirmnumber = $3 AND cstatus = ''I''', lctable, lccode)
+      USING CASE WHEN btrim(r[3]) = '1' THEN 'V' ELSE 'R' END, btrim(r[1]), btrim(r[6]);
+    n := n + 1;
+  END LOOP;
+  oresult := '99' || n || ' Record(s) Verified Successfully';
+END $$;
+INSERT INTO zensatro.tblccmbrokmast (cbrokcode, cbrokname, cstatus, cfirmnumber) VALUES ('NB2402', 'NORMAL SLAB 24 B', 'I', 'F01');

@@ -197,6 +197,88 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Modified brokerage client verification (transmission) saves: the client ticked is written to the file, sent by FTP and
+    ''' verified (transmitted) by SP_LDCLBROKERAGEVERIFY (SP_LDCLBROKERAGETRANSMIT); it then leaves the list.
+    ''' </summary>
+    <Theory>
+    <InlineData("mnuclverifyforbrokmodification", "OWN2404", "V")>
+    <InlineData("mnucltransmitbrokmodification", "OWN2405", "T")>
+    Public Sub ModifiedBrokerageClientIsVerifiedAndTransmitted(item As String, client As String, status As String)
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(item, shown)
+        Try
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBrokVerifyClient")
+                LoginTests.Answering(Sub()
+                                         Raise(Field(Of DevExpress.XtraEditors.DateEdit)(screen, "ddptodt"), "OnValidated", EventArgs.Empty)
+                                         Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                     End Sub)
+                grid.SetRowCellValue(grid.LocateByValue("CLDOWNCODE", client), "NVERIFY", 1D)
+                Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+                Assert.Contains("Clientbrokerageverify.csv", ftp.Received)
+                Assert.Contains(saved, Function(text) text.Contains("Successfully"))
+                Assert.Equal(status, OtherMastersTests.Rows("select cstatus from tblldbrokclmast where cldowncode = '" & client & "'").Rows(0)(0))
+                Assert.True(grid.RowCount = 0 OrElse grid.LocateByValue("CLDOWNCODE", client) < 0)
+            End Using
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>Brokerage slab verify saves: the code ticked goes by file and FTP to SP_BROKERAGEVERIFY, which verifies it.</summary>
+    <Fact>
+    Public Sub BrokerageSlabVerifyVerifiesACode()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokslabverify", shown)
+        Try
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim type = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lecytevo")
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwVerifyBrokerage")
+                LoginTests.Answering(Sub()
+                                         type.EditValue = "Normal Brokerage"
+                                         Raise(type, "OnValidated", EventArgs.Empty)
+                                         Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                     End Sub)
+                grid.SetRowCellValue(grid.LocateByValue("CBROKCODE", "NB2402"), "NVERIFY", 1D)
+                Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+                Assert.Contains("brokerageverify.csv", ftp.Received)
+                Assert.Contains(saved, Function(text) text.Contains("Successfully"))
+                Assert.Equal("V", OtherMastersTests.Rows("select cstatus from tblccmbrokmast where cbrokcode = 'NB2402'").Rows(0)(0))
+                Assert.True(grid.LocateByValue("CBROKCODE", "NB2402") < 0)
+            End Using
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Client fees modification saves: after Edit the CDSL fee code is changed; Save writes both depositories' fees to
+    ''' their files, sends them by FTP and sp_feesmodification keeps them, read back from the client's fee tables.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientFeesModificationSavesTheFees()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuClientFeesMidification", shown)
+        Try
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                LoginTests.Answering(Sub() CType(screen, WindowsApplication1.FrmClientFeesModification).DisplayRecords("2401"))
+                OtherMastersTests.Click(screen, "Edit")
+                Dim cdsl = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCDSLFeesDetails")
+                cdsl.SetRowCellValue(0, "Fees Code", "CDSLSTAFF")
+                Dim saved = OtherMastersTests.Click(screen, "Save")
+                Assert.Contains(saved, Function(text) text.Contains("Fees Saved Successfully"))
+                Assert.Equal(2, ftp.Received.Count)
+                Dim fees = OtherMastersTests.Rows("select cfeesmaincode, dfromdate from tblcdslclfess where ncommonclientnumber = 2401")
+                Assert.Equal("CDSLSTAFF", fees.Rows.Cast(Of DataRow)().Single()(0))
+                Assert.Equal(New Date(2026, 4, 1), CDate(fees.Rows(0)(1)))
+                Assert.Equal("NSDLGEN", OtherMastersTests.Rows("select cfeesmaincode from tblnsdlclfess where ncommonclientnumber = 2401").Rows.Cast(Of DataRow)().Single()(0))
+            End Using
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the modified brokerage client verification lists the waiting clients through the service's host.</summary>
     <Fact>
     Public Sub ClientVerificationListsThroughTheServiceOnABranchLogin()
