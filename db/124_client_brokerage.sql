@@ -17,7 +17,8 @@ CREATE TABLE zensatro.tblstockbrokcldetails (drequestdate timestamp, nbrokreques
     crmuser varchar(4000), crmremark varchar(4000), cchuser varchar(4000), cchremark varchar(4000),
     cstatusflag varchar(1), cdeliveryproposedbrokcode varchar(4000), cjobbingproposedbrokcode varchar(4000),
     creject varchar(1), cdeliverycurrbrokcode varchar(4000), cjobbingcurrbrokcode varchar(4000),
-    cautoreject varchar(1), crejectby varchar(4000), drejectdate date, cfilegenerated varchar(1), dpostdate date);
+    cautoreject varchar(1), crejectby varchar(4000), drejectdate date, cfilegenerated varchar(1), dpostdate date,
+    dampassdate timestamp, drmpassdate timestamp, dchpassdate timestamp);
 ALTER TABLE zensatro.tblparameter ADD COLUMN IF NOT EXISTS nbrokcancelldays numeric;
 UPDATE zensatro.tblparameter SET nbrokcancelldays = 3;
 -- The back office's trading calendar (over @cmldlink): the day pnDays trading days (Monday to Friday) after pdDate.
@@ -208,3 +209,29 @@ BEGIN
   oresult := '99' || n || ' Record(s) Verified Successfully';
 END $$;
 INSERT INTO zensatro.tblccmbrokmast (cbrokcode, cbrokname, cstatus, cfirmnumber) VALUES ('NB2402', 'NORMAL SLAB 24 B', 'I', 'F01');
+
+-- Brokerage reduction passing by a branch head: the user CBBRHEAD (password Brhead24), designation BR, of branch HO,
+-- a database login as every user is (made afresh: the server keeps logins, the database's grants go with it), with
+-- the rights on the program's tables that its roles give; and a request of client 2406 waiting for its branch head.
+DO $$
+BEGIN
+  IF EXISTS (SELECT 1 FROM pg_roles WHERE rolname = 'cbbrhead') THEN DROP ROLE cbbrhead; END IF;
+  CREATE ROLE cbbrhead LOGIN PASSWORD 'brhead24';
+END $$;
+GRANT USAGE ON SCHEMA zensatro TO cbbrhead;
+GRANT ALL ON ALL TABLES IN SCHEMA zensatro TO cbbrhead;
+ALTER DEFAULT PRIVILEGES IN SCHEMA zensatro GRANT ALL ON TABLES TO cbbrhead;
+INSERT INTO zensatro.tbluserlevel (coperator, cuserlevel, cdesignation, cuseremail) VALUES
+('CBBRHEAD', 'U', 'BR', 'branchhead@localhost');
+INSERT INTO zensatro.tblccmiesubbranch (coperator, cbranchcode, callowdplogin) VALUES ('CBBRHEAD', 'HO', 'Y');
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype,
+    cclientstatus) VALUES (2406, 'CB2406', 'ASHA NAIK', current_date, 1, 'T');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cterminalid, cowncode) VALUES
+(2406, 'HO', '', 'UCC2406', 'OWN2406');
+INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (2406, '', 'HO');
+INSERT INTO zensatro.tblstockbrokcldetails (drequestdate, nbrokrequestnumber, cfirmnumber, ncommonclientnumber,
+    cusername, ndeliverycurrentbrok, njobbingcurrentbrok, ndeliveryproposedbrok, njobbingproposedbrok, cremark,
+    cbranchcode, cbruser, camuser, crmuser, cchuser, cstatusflag, cdeliveryproposedbrokcode, cjobbingproposedbrokcode,
+    cdeliverycurrbrokcode, cjobbingcurrbrokcode) VALUES
+(current_date - 1, 0, '', 2406, 'CCMADMIN', 0.25, 0.05, 0.15, 0.05, 'LONG STANDING', 'HO', ' ', ' ', ' ', ' ', ' ',
+    'DEL015', 'JOB005', 'DEL025', 'JOB005');

@@ -4,17 +4,17 @@ Imports Xunit
 ' The client brokerage screens (group A2-brokerage-company, its brokerage half) as frmMenu opens them for the seeded
 ' user after the HO login, against the local database (db/start.sh, db/124_client_brokerage.sql). Needs an X display.
 Public Class ClientBrokerageTests
-    Private Shared Sub LogIn()
+    Private Shared Sub LogIn(user As String, password As String)
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, user, password) AndAlso login.AfterConnectValidate())
             Assert.True(ok)
         End Using
     End Sub
 
     ''' <summary>Logs in, clicks the menu item as the user does (frmMenu's own handler opens the screen) and gives the screen and the messages it showed.</summary>
-    Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String)) As Form
-        LogIn()
+    Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String), Optional user As String = "CCMADMIN", Optional password As String = "Ccm12345") As Form
+        LogIn(user, password)
         ClientsInDefaultFirm()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
@@ -128,6 +128,33 @@ Public Class ClientBrokerageTests
                                  End Sub)
             Assert.Equal("Y", OtherMastersTests.Rows("select creject from tblstockbrokcldetails where ncommonclientnumber = 2403").Rows(0)(0))
             Assert.True(grid.LocateByValue("CTERMINALID", "UCC2403") < 0)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Brokerage reduction passing by a branch head (the seeded user CBBRHEAD, designation BR): the request selected is
+    ''' passed with the branch head's remark typed in its column, mailed on to the branch, and leaves the branch head's list.
+    ''' </summary>
+    <Fact>
+    Public Sub BranchHeadPassesARequest()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokerageRedemconf", shown, "CBBRHEAD", "Brhead24")
+        Try
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwMain")
+            Dim row = grid.LocateByValue("CTERMINALID", "UCC2406")
+            Assert.True(row >= 0)
+            grid.SetRowCellValue(row, "CBRREMARK", "REGULAR TRADER")
+            Dim passed = OtherMastersTests.Doing(Sub()
+                                                     grid.FocusedRowHandle = row
+                                                     grid.SelectRow(row)
+                                                     Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "CmdPass").PerformClick()
+                                                 End Sub)
+            Assert.Contains("Brokerare Passed Succefully", passed)
+            Dim request = OtherMastersTests.Rows("select cbruser, cbrremark from tblstockbrokcldetails where ncommonclientnumber = 2406").Rows(0)
+            Assert.Equal({"CBBRHEAD", "REGULAR TRADER"}, {request(0), request(1)})
+            Assert.True(grid.LocateByValue("CTERMINALID", "UCC2406") < 0)
         Finally
             Close(screen)
         End Try
