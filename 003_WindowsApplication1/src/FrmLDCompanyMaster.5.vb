@@ -122,9 +122,9 @@ Partial Public Class FrmLDCompanyMaster
     ''' </summary>
     Public Overrides Function GetDisplayQuery(Optional ByVal lnQuerySeq As Integer = 2) As String
         If lnQuerySeq.Equals(3) Then
-            Return dbCompany.getCompanyMaster(mCucat, 1, "", "", gServer)
+            Return dbCompany.getCompanyMaster(LdSession, 1, "", "", gServer)
         Else
-            Return dbCompany.getCompanyMaster(mCucat, 2, "", "", gServer)
+            Return dbCompany.getCompanyMaster(LdSession, 2, "", "", gServer)
         End If
     End Function
 
@@ -143,7 +143,7 @@ Partial Public Class FrmLDCompanyMaster
     End Sub
     Public Overrides Sub FillDNFillDisplay()
         Dim lcstr = ""
-        lcstr = dbCompany.getCompanyMaster(mCucat, 8, "", "", gServer)
+        lcstr = dbCompany.getCompanyMaster(LdSession, 8, "", "", gServer)
         ' Query mode 8 supplies the firm choices for the checked list.
         FillDNFillDisplay(lcstr, {_NM}, chkCboEditFirmNo, gServer)
     End Sub
@@ -311,7 +311,7 @@ Partial Public Class FrmLDCompanyMaster
         Try
             With leSecurityType
                 If .Properties.DataSource Is Nothing Then
-                    Dim lcsqlCode = dbCompany.getCompanyMaster(mCucat, 7, "", "", gServer)
+                    Dim lcsqlCode = dbCompany.getCompanyMaster(LdSession, 7, "", "", gServer)
                     Dim lcOutErrormsg As String = ""
                     .Properties.DataSource = GetDataTable(lcsqlCode, gInstance1, gSchema, gvarptcnstr(0), lcOutErrormsg, gServer).DefaultView
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(_TYP, 10, _OPANJNG))

@@ -181,4 +181,10 @@ Namespace Global
             Return StringTable.GetString(n)
         End Function
     End Class
+    ''' <summary>The L&D scrip company master reads its messages as _LDMasterMsg.GetMessage(n): the string at offset n.</summary>
+    Public NotInheritable Class _LDMasterMsg
+        Public Shared Function GetMessage(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
 End Namespace

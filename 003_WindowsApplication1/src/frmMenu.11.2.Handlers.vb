@@ -30,13 +30,6 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub mnuldcompany_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldcompany.ItemClick
-        Call MainformDisplay()
-        FrmLDCompanyMaster.MdiParent = Me
-        FrmLDCompanyMaster.Show()
-        mnuldcompany.Enabled = False
-    End Sub
-
     Private Sub clverifyforretransm_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles clverifyforretransm.ItemClick
         Dim lcmenuname As String = "Transmittedclientverify"
         Dim lcformName As String = "Modified Client Verification"

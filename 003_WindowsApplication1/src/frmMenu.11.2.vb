@@ -498,4 +498,10 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+    Private Sub mnuldcompany_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldcompany.ItemClick
+        Call MainformDisplay()
+        FrmLDCompanyMaster.MdiParent = Me
+        FrmLDCompanyMaster.Show()
+        mnuldcompany.Enabled = False
+    End Sub
 End Class

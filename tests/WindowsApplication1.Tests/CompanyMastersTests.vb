@@ -210,4 +210,25 @@ Public Class CompanyMastersTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' L&D Company Master (scrip companies) opens from its menu item with its firm list, its menu item disabled while it
+    ''' is open; its company list and record queries are TORVEDOR's getCompanyMaster (the hidden string table), so it
+    ''' lists no company.
+    ''' </summary>
+    <Fact>
+    Public Sub LdCompanyMasterOpensFromItsMenuItem()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldcompany", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(menu)
+        Dim opening = OtherMastersTests.Doing(Sub() item.PerformClick())
+        Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmLDCompanyMaster" AndAlso Not f.IsDisposed)
+        Try
+            Assert.True(screen.Visible, String.Join("||", opening))
+            Assert.False(item.Enabled)
+            Assert.True(opening.Count = 0, String.Join("||", opening))
+            Assert.Equal(0, CType(OtherMastersTests.Member(screen, "grVWAllData"), DevExpress.XtraGrid.Views.Grid.GridView).RowCount)
+        Finally
+            OtherMastersTests.Leave((screen, item))
+        End Try
+    End Sub
+
 End Class
