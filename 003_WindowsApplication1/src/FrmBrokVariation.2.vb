@@ -5,9 +5,9 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmBrokVariation
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim objcls As LDcommonFunctions
+    Dim objcls As New LDcommonFunctions
     Dim blnclose As Boolean
-    Dim objclsmasterother As TORVEDOR.clsMasterother
+    Dim objclsmasterother As New TORVEDOR.clsMasterother
     ''' <summary>
     ''' Every close attempt is cancelled while blnclose is False, so the form cannot close until
     ''' that flag has been set to True.

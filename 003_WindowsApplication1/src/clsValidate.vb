@@ -1305,7 +1305,7 @@ Public Class clsValidate
         ''' The body matches NewValidate line for line, so a change to one belongs in both. It
         ''' overloads the base Validate and does not override it.
         ''' </summary>
-        Public Function Validate(loControl As System.Windows.Forms.Control, loValueToCheck As Object, lcCheckString As String, loLayoyutControl As String, Optional ByVal lcControl As Boolean = False) As Boolean
+        Public Function Validate(loControl As System.Windows.Forms.Control, loValueToCheck As Object, lcCheckString As String, Optional loLayoyutControl As String = "", Optional ByVal lcControl As Boolean = False) As Boolean
             Try
                 With ConditionValidationRulech
                     .ConditionOperator = ConditionOperator.Contains

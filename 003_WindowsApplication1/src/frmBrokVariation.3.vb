@@ -23,7 +23,7 @@ Partial Public Class frmBrokVariation
     Private bIsDirty As Boolean
     Private bIsFlag As Boolean
     Private bDirt As Boolean
-    Dim ObjMasterOther As clsMasterother
+    Dim ObjMasterOther As New clsMasterother
     Dim ObjMaster As clsLdmasterdetails
 
     Private Sub leldfirmname_BeforePopUp(sender As Object, e As System.EventArgs)

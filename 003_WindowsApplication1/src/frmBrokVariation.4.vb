@@ -13,7 +13,7 @@ Partial Public Class frmBrokVariation
     Inherits DevExpress.XtraEditors.XtraForm
 
 #Region " Global Variables / Properties "
-    Private mobjMasterOther As clsMasterother
+    Private mobjMasterOther As New clsMasterother
     Private mbExitConfirmed As Boolean ' Exit button flag
     Private mcFileStamp As String
     Private mcFileName As String
@@ -87,7 +87,7 @@ Partial Public Class frmBrokVariation
         Dim lcFromClientType As String = String.Empty
         Dim lcToClientType As String = String.Empty
 
-        lcRetStr = mobjMasterOther.getBrokerageVariation(gcCompanyCode, 7, leBrokType.Text, lebranchcode.Text, leldfirmname.EditValue, ctxtFamilyCodeFrom.Text, leBookType.EditValue, ctxtFamilyCodeTo.Text, nchkFamilyCode.Checked, nchkBranchSelection.Checked, leOldBrokCode.Text, leExchange.Text, gconMain)
+        lcRetStr = mobjMasterOther.getBrokerageVariation(MainProcess, 7, leBrokType.Text, lebranchcode.Text, leldfirmname.EditValue, ctxtFamilyCodeFrom.Text, leBookType.EditValue, ctxtFamilyCodeTo.Text, nchkFamilyCode.Checked, nchkBranchSelection.Checked, leOldBrokCode.Text, leExchange.Text, gconMain)
 
         Return lcRetStr
 
@@ -121,7 +121,7 @@ Partial Public Class frmBrokVariation
                 Dim splVar() As String
                 ' This uses the same builder as the client query, but with a different mode, blank
                 ' book and exchange, and both flags False.
-                lcRetStr = mobjMasterOther.getBrokerageVariation(gcCompanyCode, 8, "", lebranchcode.Text, leldfirmname.EditValue, ctxtFamilyCodeFrom.Text, "", ctxtFamilyCodeTo.Text, False, False, "", "", gconMain)
+                lcRetStr = mobjMasterOther.getBrokerageVariation(MainProcess, 8, "", lebranchcode.Text, leldfirmname.EditValue, ctxtFamilyCodeFrom.Text, "", ctxtFamilyCodeTo.Text, False, False, "", "", gconMain)
 
                 With frm
                     .pcSearchFormCap = StringTable.GetString(2739499)

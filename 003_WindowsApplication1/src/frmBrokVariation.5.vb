@@ -4,7 +4,7 @@ Imports System.IO
 Partial Public Class frmBrokVariation
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private objMasterBLL As TORVEDOR.clsMasterother
+    Private objMasterBLL As New TORVEDOR.clsMasterother
 
     Private Function LoadCSV(ByVal pstrPath As String, ByVal pFrmObj As DevExpress.XtraEditors.XtraForm) As Boolean
         Dim FileDetails As New IO.FileInfo(pstrPath)

@@ -179,4 +179,17 @@ Partial Public Class frmMenu
         frmClientBrokUpdation.Show()
         mnuClientBrokUpdation.Enabled = False
     End Sub
+
+    Private Sub mnuBrokVariation_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBrokVariation.ItemClick
+        Dim lcMenuName As String = "BROKVARIATION"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        MainformDisplay()
+        frmBrokVariation.MdiParent = Me
+        frmBrokVariation.Show()
+        mnuBrokVariation.Enabled = False
+    End Sub
 End Class

@@ -1233,6 +1233,8 @@ Namespace DevExpress.XtraLayout
         Friend Sub RaiseShown()
             RaiseEvent Shown(Me, EventArgs.Empty)
         End Sub
+        ''' <summary>Whether a double-click on the group's caption expands or collapses it.</summary>
+        Public Property ExpandOnDoubleClick As Boolean
     End Class
 
     Public Class GroupCaptionImageOptions

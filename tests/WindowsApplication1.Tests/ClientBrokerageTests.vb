@@ -362,4 +362,22 @@ Public Class ClientBrokerageTests
             Close(screen)
         End Try
     End Sub
+    ''' <summary>
+    ''' Brokerage variation (another program's screen) opens from its menu item with only its firm input open; its lists
+    ''' are TORVEDOR's getBrokerageVariation (the hidden string table) and its save another program's web service.
+    ''' </summary>
+    <Fact>
+    Public Sub BrokerageVariationOpensFromItsMenuItem()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokVariation", shown)
+        Try
+            Assert.Equal("frmBrokVariation", screen.GetType().Name)
+            Assert.True(screen.Visible, String.Join("|", shown))
+            Assert.Empty(shown)
+            Assert.False(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leExchange").Enabled)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
 End Class
