@@ -257,3 +257,90 @@ CREATE TABLE zensatro.tblutioraprofile (
   cfaillogattempt varchar(20), cpwdlifetime varchar(20), cpwdreusetime varchar(20), cpwdreusemax varchar(20),
   cpwdlocktime varchar(20), cpwdgracetime varchar(20), nminpswlength numeric, cconcurrentsession varchar(1),
   capproved varchar(1));
+
+-- The L&D client details that NACH registration and SIP details look a client up in (by its terminal id, the UCC
+-- code): its mobile, e-mail, cheque print name and its DP bank with the bank's MICR, IFSC and RTGS name. The client
+-- tables are also other groups' (db/122, db/124, db/129), hence IF NOT EXISTS.
+CREATE TABLE IF NOT EXISTS zensatro.tblldclchqprdet (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldclchqprdet ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cchequeprintname varchar(4000);
+ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS crocode varchar(4000);
+ALTER TABLE zensatro.tblcldetails ADD COLUMN IF NOT EXISTS cemailaddress varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblldcldpbank (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldcldpbank ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000), ADD COLUMN IF NOT EXISTS cbankcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbankname varchar(4000), ADD COLUMN IF NOT EXISTS cbankaccountnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS nbankaccounttype integer, ADD COLUMN IF NOT EXISTS cbankmicrcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbankbranchcode varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblldclbankdetails (ncommonclientnumber numeric, cfirmnumber varchar(4000),
+    cbankcode varchar(4000), cbankname varchar(4000), cbankaccountnumber varchar(4000), cifsccode varchar(4000),
+    cbranchcode varchar(4000), nbankaccounttype integer);
+ALTER TABLE zensatro.tblldclbankdetails ADD COLUMN IF NOT EXISTS cbankmicrcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS crtgsname varchar(4000);
+
+-- NACH registration's Save: the client of the UCC code (its L&D terminal id) gets (I) or changes (U) its mandate, or
+-- loses it (D); a mandate saved as Verify is activated that day. Answers "99~" and the message, as the screen splits it.
+CREATE PROCEDURE zensatro.sp_cmnachregistration(OUT oresult varchar, iuact varchar, icucccode varchar,
+    icapplicantname varchar, icclientname varchar, icemailid varchar, iccontactno varchar, icbankacholdername varchar,
+    icbankname varchar, icbankacno varchar, icbranchname varchar, icbankaccounttype varchar, icbankmicrcode varchar,
+    icrtgsname varchar, icumrn varchar, icutilitycode varchar, icsponserbankcode varchar, inamount varchar,
+    idstartdate varchar, idenddate varchar, icfrequency varchar, icdebittype varchar, icrefno1 varchar, icrefno2 varchar,
+    icuntilcancel varchar, icnoofinstallment varchar, icifsccode varchar, icstatus varchar, icstatusremark varchar)
+LANGUAGE plpgsql AS $$
+DECLARE n numeric;
+BEGIN
+  SELECT max(ncommonclientnumber) INTO n FROM zensatro.tblldcldetails WHERE trim(cterminalid) = trim(icucccode);
+  IF n IS NULL THEN oresult := '98UCC Code ' || coalesce(icucccode, '') || ' does not exist in LD'; RETURN; END IF;
+  IF upper(iuact) = 'D' THEN
+    DELETE FROM zensatro.tblnachregentry WHERE ncommonclientnumber = n;
+    oresult := '99~NACH Registration Deleted Successfully'; RETURN;
+  ELSIF upper(iuact) = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.tblnachregentry WHERE ncommonclientnumber = n) THEN
+      oresult := '98UCC Code Already Exist in database.'; RETURN;
+    END IF;
+    INSERT INTO zensatro.tblnachregentry (ncommonclientnumber) VALUES (n);
+  END IF;
+  UPDATE zensatro.tblnachregentry SET cucccode = trim(icucccode), capplicantname = icapplicantname,
+      cclientname = icclientname, cemailid = icemailid, ccontactno = iccontactno, cbankacholdername = icbankacholdername,
+      cbankname = icbankname, cbankacno = icbankacno, cbranchname = icbranchname, cbankaccounttype = icbankaccounttype,
+      cbankmicrcode = icbankmicrcode, crtgsname = icrtgsname, cumrn = icumrn, cutilitycode = icutilitycode,
+      csponserbankcode = icsponserbankcode, namount = nullif(trim(inamount), '')::numeric,
+      dstartdate = to_date(nullif(trim(idstartdate), ''), 'DD/MM/YYYY'), denddate = to_date(nullif(trim(idenddate), ''), 'DD/MM/YYYY'),
+      cfrequency = icfrequency, cdebittype = icdebittype, crefno1 = icrefno1, crefno2 = icrefno2, cuntilcancel = icuntilcancel,
+      cnoofinstallment = icnoofinstallment, cifsccode = icifsccode, cstatus = icstatus, cstatusremark = icstatusremark,
+      dactivationdate = CASE WHEN icstatus = 'Verify' THEN coalesce(dactivationdate, current_date) ELSE dactivationdate END
+  WHERE ncommonclientnumber = n;
+  oresult := '99~NACH Registration Saved Successfully';
+END $$;
+
+-- SIP details' Save: the plan (I new, U changed) with one row for each scrip of the file (code,name,quantity,) that
+-- the screen sends by FTP to the output folder; a changed plan's rows are written again.
+CREATE PROCEDURE zensatro.sp_sipclientdetails(OUT oresult varchar, iuact varchar, incommonclientnumber varchar,
+    insiprefno numeric, icucccode varchar, icsipstatus varchar, icclientname varchar, icbranchname varchar,
+    icbranchregion varchar, idperiodfrom varchar, idperiodto varchar, ictriggerdate varchar, icfrequency varchar,
+    icauthremark varchar, icauthuser varchar, icfiledirectory varchar, icscriptfile varchar, intenure numeric)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  r text[];
+  n integer := 0;
+BEGIN
+  IF coalesce(trim(icucccode), '') = '' THEN oresult := '98UCC Code cannot be blank'; RETURN; END IF;
+  IF upper(iuact) = 'I' AND EXISTS (SELECT 1 FROM zensatro.tblsipclientdet WHERE nsiprefno = insiprefno) THEN
+    oresult := '98SIP Ref No ' || insiprefno || ' already exists'; RETURN;
+  END IF;
+  DELETE FROM zensatro.tblsipclientdet WHERE nsiprefno = insiprefno;
+  FOR r IN SELECT string_to_array(line, ',')
+           FROM regexp_split_to_table(replace(pg_read_file(rtrim(icfiledirectory, '/') || '/' || ltrim(icscriptfile, '/')), U&'\FEFF', ''), E'\r?\n') AS line
+           WHERE trim(split_part(line, ',', 1)) <> '' LOOP
+    INSERT INTO zensatro.tblsipclientdet (ncommonclientnumber, nsiprefno, cucccode, csipstatus, cclientname, cbranchname,
+        cbranchregion, dperiodfrom, dperiodto, ctriggerdate, cfrequency, cauthremark, cauthuser, ntenure, cscripcode,
+        cscripname, nquantity)
+    VALUES (nullif(trim(incommonclientnumber), '')::numeric, insiprefno, trim(icucccode), icsipstatus, icclientname,
+        icbranchname, icbranchregion, to_date(nullif(trim(idperiodfrom), ''), 'DD/MM/YYYY'),
+        to_date(nullif(trim(idperiodto), ''), 'DD/MM/YYYY'), ictriggerdate, icfrequency, icauthremark, icauthuser, intenure,
+        trim(r[1]), trim(r[2]), nullif(trim(r[3]), '')::numeric);
+    n := n + 1;
+  END LOOP;
+  IF n = 0 THEN oresult := '98Error: the plan has no scrip'; RETURN; END IF;
+  oresult := '99SIP Ref No ' || insiprefno || CASE WHEN upper(iuact) = 'I' THEN ' Saved' ELSE ' Updated' END || ' Successfully';
+END $$;

@@ -696,6 +696,17 @@ Namespace DevExpress.XtraEditors
             AddHandler cal.DateSelected, Sub(s, e) ClosePopup(e.Start.Date, True)
             Return cal
         End Function
+
+        ''' <summary>A date's text set by code is its value at once (a typed one becomes it on leaving).</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+                CommitText()
+            End Set
+        End Property
     End Class
 
     ''' <summary>A text editor with a drop-down list of Properties.Items.</summary>

@@ -100,19 +100,124 @@ Public Class UtiMastersTests
         End Using
     End Sub
 
-    ''' <summary>SIP details opens from its menu item; Add gives the new plan the next SIP reference number.</summary>
+    ''' <summary>
+    ''' SIP details saves a plan of two scrips for a client registered for NACH: Add (the next SIP reference number), the UCC code (its client, branch and
+    ''' region come with it), tenure, trigger day (the period follows), the scrips, Save: the scrip file goes by FTP to
+    ''' sp_SIPclientDetails, which keeps one row a scrip; Browse shows the plan again.
+    ''' </summary>
     <Fact>
-    Public Sub SipDetailsOpensAndAddGivesTheNextReferenceNumber()
-        Dim opened = Masters.Opened("mnuSIPclientDetails", "frmSIPclientDetails")
+    Public Sub SipDetailsSavesAPlanAndShowsItAgain()
+        Dim execute = LdClient(92702, "SIP27")
+        execute("insert into tblnachregentry (ncommonclientnumber, cucccode, cstatus) values (92702, 'SIP27', 'Verify')")
+        Using New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = Masters.Opened("mnuSIPclientDetails", "frmSIPclientDetails")
+            Dim screen = opened.Screen
+            Try
+                Dim before = CLng(Masters.Rows("select last_value + case when is_called then 1 else 0 end from zensatro.seqrefnumber").Rows(0)(0))
+                Masters.Click(screen, "Add")
+                Dim refno = CStr(Masters.Member(screen, "ctxtSIPrefno").Text)
+                Assert.Equal(CStr(before), refno)
+                Masters.Type(screen, "ctxtUCCcode", "SIP27")
+                Leaving(screen, "ctxtUCCcode")
+                Assert.Equal("Kiran Shah", CStr(Masters.Member(screen, "ctxtClientname").Text))
+                Assert.Equal("BR27", CStr(Masters.Member(screen, "ctxtBranchname").Text))
+                Masters.Type(screen, "ctxtTenure", "12")
+                Leaving(screen, "ctxtTenure")
+                CType(Masters.Member(screen, "leTriggerDate"), DevExpress.XtraEditors.BaseEdit).EditValue = "14"
+                Leaving(screen, "leTriggerDate")
+                Leaving(screen, "dPeriodfrom")
+                Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Masters.Member(screen, "grvwSIPclientDet")
+                For Each scrip In {("RELI", "RELIANCE", 10), ("INFY", "INFOSYS", 5)}
+                    If view.GetRowCellValue(view.RowCount - 1, "OOWNCODE").ToString().Trim() <> "" Then view.AddNewRow()
+                    view.SetRowCellValue(view.RowCount - 1, "OOWNCODE", scrip.Item1)
+                    view.SetRowCellValue(view.RowCount - 1, "FIBSACCT", scrip.Item2)
+                    view.SetRowCellValue(view.RowCount - 1, "QUANTITY", scrip.Item3)
+                Next
+                Dim saved = Masters.Click(screen, "Save")
+                Assert.True(saved.Any(Function(m) m.Contains("Saved Successfully")), String.Join("|", saved))
+                Dim stored = Masters.Rows($"select cscripcode, nquantity, cclientname, ntenure, dperiodto - dperiodfrom > 300 from tblsipclientdet where nsiprefno = {refno} order by cscripcode")
+                Assert.Equal({"INFY|5|Kiran Shah|12|True", "RELI|10|Kiran Shah|12|True"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v).Trim()))))
+
+                LoginTests.Answering(Sub() screen.GetType().GetMethod("frmSIPclientDetails_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {screen, New KeyEventArgs(Keys.Escape)}))
+                Masters.Click(screen, "Browse", pick:=refno)
+                Assert.Equal("SIP27", CStr(Masters.Member(screen, "ctxtUCCcode").Text))
+                Assert.Equal(2, view.RowCount)
+            Finally
+                Masters.Leave(opened)
+                execute("delete from tblsipclientdet where cucccode = 'SIP27'")
+                execute("delete from tblnachregentry where ncommonclientnumber = 92702")
+                LdClient(92702, Nothing)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' NACH registration registers a client: Add, its UCC code (its L&amp;D client's contact and bank details come with
+    ''' it), amount, frequency, debit type and installments, Save through sp_cmnachregistration; Browse finds the
+    ''' mandate again, Edit changes its amount.
+    ''' </summary>
+    <Fact>
+    Public Sub NachRegistrationRegistersAClientAndChangesItsMandate()
+        Dim execute = LdClient(92701, "NACH27")
+        Dim opened = Masters.Opened("MnuNACHRegEntry", "frmNachRegistrationEntry")
+        Dim screen = opened.Screen
         Try
-            Dim before = CLng(Masters.Rows("select last_value + case when is_called then 1 else 0 end from zensatro.seqrefnumber").Rows(0)(0))
-            Masters.Click(opened.Screen, "Add")
-            Assert.Equal(CStr(before), CStr(Masters.Member(opened.Screen, "ctxtSIPrefno").Text))
-            Assert.Equal("Monthly", CStr(Masters.Member(opened.Screen, "ctxtFreqauncy").Text))
+            Masters.Click(screen, "Add")
+            Masters.Type(screen, "ctxtUCC", "NACH27")
+            Leaving(screen, "ctxtUCC")
+            Assert.Equal("State Bank", CStr(Masters.Member(screen, "ctxtbankname").Text))
+            Assert.Equal("kiran@example.com", CStr(Masters.Member(screen, "ctxtemailid").Text))
+            Masters.Type(screen, "ctxtAmount", "5000")
+            CType(Masters.Member(screen, "leFrequency"), DevExpress.XtraEditors.BaseEdit).EditValue = "Monthly"
+            CType(Masters.Member(screen, "leDebitType"), DevExpress.XtraEditors.BaseEdit).EditValue = "Fixed Amount"
+            Masters.Type(screen, "ctxtNoOfinstallments", "12")
+            Dim saved = Masters.Click(screen, "Save")
+            Assert.Equal({"Do You Want To Save", "NACH Registration Saved Successfully"}, saved)
+            Dim row = Masters.Rows("select cucccode, namount, cbankacno, cfrequency, cstatus from tblnachregentry where ncommonclientnumber = 92701").Rows(0)
+            Assert.Equal({"NACH27", "5000", "30092701", "Monthly", "Active"}, row.ItemArray.Select(Function(v) CStr(v).Trim()))
+
+            Masters.Click(screen, "Browse", pick:="92701")
+            Assert.Equal("5000", CStr(Masters.Member(screen, "ctxtAmount").Text))
+            Masters.Click(screen, "Edit")
+            Masters.Type(screen, "ctxtAmount", "6000")
+            Masters.Click(screen, "Save")
+            Assert.Equal("6000", CStr(Masters.Rows("select namount from tblnachregentry where ncommonclientnumber = 92701").Rows(0)(0)))
         Finally
             Masters.Leave(opened)
+            execute("delete from tblnachregentry where ncommonclientnumber = 92701")
+            LdClient(92701, Nothing)
         End Try
     End Sub
+
+    ''' <summary>The user leaves the screen's field: its Validating handler runs, as focus leaving it runs it.</summary>
+    Private Shared Sub Leaving(screen As Form, field As String)
+        Dim handler = screen.GetType().GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Single(Function(m) m.Name.Equals(field & "_Validating", StringComparison.OrdinalIgnoreCase))
+        Masters.Doing(Sub() handler.Invoke(screen, {Masters.Member(screen, field), New System.ComponentModel.CancelEventArgs()}))
+    End Sub
+
+    ''' <summary>
+    ''' An L&amp;D client of that number whose terminal id (the UCC code) is given, with its contact, cheque name and DP bank
+    ''' (written through the program's LD_Execute); with no terminal id its rows go. Gives the program's LD_Execute.
+    ''' </summary>
+    Private Shared Function LdClient(number As Integer, terminal As String) As Action(Of String)
+        Dim method = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        Dim execute As Action(Of String) = Sub(sql) method.Invoke(Nothing, {sql})
+        If terminal Is Nothing Then
+            For Each table In {"tblclmast", "tblcldetails", "tblldcldetails", "tblldclchqprdet", "tblldcldpbank", "tblldclbankdetails"}
+                execute($"delete from {table} where ncommonclientnumber = {number}")
+            Next
+            Return execute
+        End If
+        Dim menu = Masters.LoggedInMenu()
+        LoginTests.Answering(Sub() menu.Dispose())
+        execute($"insert into tblclmast (ncommonclientnumber, cclientcode, cclientname, cclientstatus) values ({number}, '{terminal}', 'Kiran Shah', 'T')")
+        execute($"insert into tblcldetails (ncommonclientnumber, cmobilenumber, cemailaddress) values ({number}, '9820012345', 'kiran@example.com')")
+        execute($"insert into tblldcldetails (ncommonclientnumber, cfirmnumber, cterminalid, cowncode, crocode) values ({number}, 'F27', '{terminal}', '{terminal}', 'RO27')")
+        execute($"insert into tblldclchqprdet (ncommonclientnumber, cfirmnumber, cchequeprintname) values ({number}, 'F27', 'KIRAN SHAH')")
+        execute($"insert into tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cbankcode, cbankname, cbankaccountnumber, nbankaccounttype, cbankmicrcode) values ({number}, 'F27', 'BR27', 'SBI', 'State Bank', '300{number}', 1, '400002027')")
+        execute($"insert into tblldclbankdetails (ncommonclientnumber, cfirmnumber, cbankcode, cbankname, cbankaccountnumber, cbankmicrcode, cifsccode, crtgsname) values ({number}, 'F27', 'SBI', 'State Bank', '300{number}', '400002027', 'SBIN0000027', 'STATE BANK')")
+        Return execute
+    End Function
 
     ''' <summary>
     ''' The RM master through its toolbar: Add gives the next employee code, the RM is saved, found again with
@@ -159,9 +264,8 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
-    ''' <summary>NACH registration (through its role check), the agent master, User Level Setting, User Group Master and the three approvals open from their menu items and close on Exit.</summary>
+    ''' <summary>The agent master, User Level Setting, User Group Master and the three approvals open from their menu items and close on Exit.</summary>
     <Theory>
-    <InlineData("MnuNACHRegEntry", "frmNachRegistrationEntry")>
     <InlineData("mnuagent", "FrmAgentMaster")>
     <InlineData("mnuUtiuserlevel", "frmUtiUserMenuRole")>
     <InlineData("mnuUtiUserGroupMast", "frmutigroupmaster")>
