@@ -358,3 +358,116 @@ INSERT INTO zensatro.tblinventory (nserialno, dentrydate, naccounttype, cdoctype
     cformstatus, cremarks, cmaker) VALUES
 (9001, DATE '2020-01-05', 1, 'KYC', 'RPT', 'RPT0001', 'HO', 'UNUSED', 'Reports seed', 'CCMADMIN');
 
+
+-- The user group profile (ComRptutiUSERGroupProfile) names each menu by its path: fn_getmenuname gives the caption of
+-- the menu at that level (1 the top) above the control, whose menu level code holds two characters a level ("01",
+-- "0101", "010101"); none where the control's code is shorter.
+CREATE FUNCTION zensatro.fn_getmenuname(p_ccontrolname varchar, p_nlevel integer) RETURNS varchar
+LANGUAGE sql STABLE AS $$
+  SELECT p.ccaptionprompt FROM zensatro.tblmenu c JOIN zensatro.tblmenu p
+      ON p.coperator = c.coperator AND btrim(p.cmenulevel) = substr(btrim(c.cmenulevel), 1, 2 * p_nlevel)
+   WHERE c.ccontrolname = p_ccontrolname AND c.coperator = 'ZENSATRO' AND length(btrim(c.cmenulevel)) >= 2 * p_nlevel
+   ORDER BY p.nmenuindex LIMIT 1
+$$;
+-- Oracle's REGEXP_REPLACE without a replacement removes every match (the count of a comma list's items).
+CREATE FUNCTION zensatro.regexp_replace(source text, pattern text) RETURNS text LANGUAGE sql IMMUTABLE AS $$
+  SELECT regexp_replace(source, pattern, '', 'g')
+$$;
+
+-- Oracle's audit trail of users and roles (the Oracle audit report, ComRptutiOracleAudit): here the program's own
+-- user audit (tblutiuseraudit): a user made (no old name), locked or unlocked, or moved into another group (its role).
+CREATE VIEW public.dba_audit_trail AS
+SELECT upper(a.cusername)::varchar AS username, a.cmachineip::varchar AS userhost, a.dmoddate AS timestamp,
+       'CREATE USER'::varchar AS action_name, 'CREATE USER'::varchar AS priv_used,
+       ('create user ' || a.cuserid)::varchar AS sql_text, upper(a.cuserid)::varchar AS obj_name, NULL::varchar AS grantee
+  FROM zensatro.tblutiuseraudit a WHERE coalesce(btrim(a.oldcusername), '') = ''
+UNION ALL
+SELECT upper(a.cusername), a.cmachineip, a.dmoddate, 'ALTER USER', 'ALTER USER',
+       'alter user ' || a.cuserid || CASE WHEN a.newcuserlock = 'Y' THEN ' account lock' ELSE ' account unlock' END,
+       upper(a.cuserid), NULL
+  FROM zensatro.tblutiuseraudit a
+ WHERE coalesce(btrim(a.oldcusername), '') <> '' AND coalesce(a.oldcuserlock, 'N') <> coalesce(a.newcuserlock, 'N')
+UNION ALL
+SELECT upper(a.cusername), a.cmachineip, a.dmoddate, 'GRANT ROLE', 'GRANT ANY ROLE',
+       'grant ' || a.newcgroupid || ' to ' || a.cuserid, upper(a.newcgroupid), upper(a.cuserid)
+  FROM zensatro.tblutiuseraudit a
+ WHERE coalesce(btrim(a.oldcusername), '') <> '' AND coalesce(btrim(a.newcgroupid), '') <> ''
+   AND coalesce(a.oldcgroupid, '') <> a.newcgroupid;
+GRANT SELECT ON public.dba_audit_trail TO PUBLIC;
+INSERT INTO zensatro.tblutiuseraudit (cuserid, oldcusername, newcusername, newcloginstatus, newdcreateddate, dmoddate,
+    cusername, cmachineip) VALUES ('RPTUSER1', NULL, 'REPORT USER', 'N', now(), now(), 'CCMADMIN', '127.0.0.3');
+
+-- The ageing report (ComRptAgeing) and the inward details (InwardDetailsRpt): each inwarded form with its branch,
+-- maker, checker, courier, tele-caller and physical documents, its rejection reasons (a comma list of tblreason's
+-- codes), and the dates of its audit (received, rejected, verified, uploaded to the depository, transmitted).
+ALTER TABLE zensatro.tblclientinward ADD COLUMN IF NOT EXISTS crejectionid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000), ADD COLUMN IF NOT EXISTS cmaker varchar(4000),
+    ADD COLUMN IF NOT EXISTS cchecker varchar(4000), ADD COLUMN IF NOT EXISTS cpannumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS nentrymethod numeric, ADD COLUMN IF NOT EXISTS cacspecificcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdocumentid varchar(4000), ADD COLUMN IF NOT EXISTS ccouriercode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cchecker2 varchar(4000), ADD COLUMN IF NOT EXISTS cmodtype varchar(4000),
+    ADD COLUMN IF NOT EXISTS cmodifystatus varchar(4000), ADD COLUMN IF NOT EXISTS crmcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS csmcode varchar(4000), ADD COLUMN IF NOT EXISTS cbankmicrcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbankname varchar(4000), ADD COLUMN IF NOT EXISTS dchequedate timestamp,
+    ADD COLUMN IF NOT EXISTS cchequenumber varchar(4000), ADD COLUMN IF NOT EXISTS namount numeric,
+    ADD COLUMN IF NOT EXISTS cdescription varchar(4000), ADD COLUMN IF NOT EXISTS cresnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cofficenumber varchar(4000), ADD COLUMN IF NOT EXISTS cemailaddress varchar(4000),
+    ADD COLUMN IF NOT EXISTS cremark varchar(4000), ADD COLUMN IF NOT EXISTS cregioncode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cinwardmode varchar(4000), ADD COLUMN IF NOT EXISTS cdpscheme varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctokenbypass varchar(4000), ADD COLUMN IF NOT EXISTS ckraflag varchar(4000),
+    ADD COLUMN IF NOT EXISTS cioflag varchar(4000), ADD COLUMN IF NOT EXISTS cpodno varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctelecaller varchar(4000), ADD COLUMN IF NOT EXISTS cauditor varchar(4000),
+    ADD COLUMN IF NOT EXISTS dstatusdate timestamp, ADD COLUMN IF NOT EXISTS dauditordate timestamp,
+    ADD COLUMN IF NOT EXISTS cauditorremarks varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctelecollerremarks varchar(4000), ADD COLUMN IF NOT EXISTS csendrecflag varchar(4000),
+    ADD COLUMN IF NOT EXISTS cavp varchar(4000), ADD COLUMN IF NOT EXISTS casm varchar(4000),
+    ADD COLUMN IF NOT EXISTS creferenceno varchar(4000), ADD COLUMN IF NOT EXISTS noutbatchno numeric,
+    ADD COLUMN IF NOT EXISTS cotherrejreason varchar(4000), ADD COLUMN IF NOT EXISTS cotherreject varchar(4000),
+    ADD COLUMN IF NOT EXISTS nattempt numeric, ADD COLUMN IF NOT EXISTS cattemptremark1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cattemptremark2 varchar(4000), ADD COLUMN IF NOT EXISTS cattemptremark3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cattemptremark4 varchar(4000), ADD COLUMN IF NOT EXISTS cattemptremark5 varchar(4000),
+    ADD COLUMN IF NOT EXISTS dreceiveddate timestamp, ADD COLUMN IF NOT EXISTS dverifieddate timestamp,
+    ADD COLUMN IF NOT EXISTS dtransmitdate timestamp, ADD COLUMN IF NOT EXISTS ceqcommformcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdematcode varchar(4000), ADD COLUMN IF NOT EXISTS crequestno varchar(4000),
+    ADD COLUMN IF NOT EXISTS cphysicaldocreceived varchar(4000),
+    ADD COLUMN IF NOT EXISTS dphydocreceiveddate timestamp,
+    ADD COLUMN IF NOT EXISTS cphysicaldocverified varchar(4000),
+    ADD COLUMN IF NOT EXISTS dphydocverifieddate timestamp, ADD COLUMN IF NOT EXISTS cphydocrecivedby varchar(4000),
+    ADD COLUMN IF NOT EXISTS cphydocverifiedby varchar(4000);
+ALTER TABLE zensatro.tblauditclmast ADD COLUMN IF NOT EXISTS cnewclientcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnewrejectreason varchar(4000), ADD COLUMN IF NOT EXISTS coldformstatus varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnewformstatus varchar(4000), ADD COLUMN IF NOT EXISTS noldcdslbatchno numeric,
+    ADD COLUMN IF NOT EXISTS nnewcdslbatchno numeric, ADD COLUMN IF NOT EXISTS coldclientcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS coldclientstatus varchar(4000), ADD COLUMN IF NOT EXISTS cnewclientstatus varchar(4000);
+ALTER TABLE zensatro.tblclientinwardaudit ADD COLUMN IF NOT EXISTS newcrejectionid varchar(4000),
+    ADD COLUMN IF NOT EXISTS oldcclientstatusn varchar(4000),
+    ADD COLUMN IF NOT EXISTS newcclientstatusn varchar(4000), ADD COLUMN IF NOT EXISTS oldcrejectionid varchar(4000),
+    ADD COLUMN IF NOT EXISTS oldctelecollerremarks varchar(4000),
+    ADD COLUMN IF NOT EXISTS newctelecollerremarks varchar(4000);
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS dkraackdate timestamp;
+-- Oracle compares a text with a number as numbers (a reason code split out of the comma list with tblreason's).
+CREATE FUNCTION zensatro.text_eq_numeric(text, numeric) RETURNS boolean LANGUAGE sql IMMUTABLE AS $$ SELECT $1::numeric = $2 $$;
+CREATE OPERATOR zensatro.= (LEFTARG = text, RIGHTARG = numeric, FUNCTION = zensatro.text_eq_numeric);
+-- NVL of a text (a trimmed count, a date as text) with a number default (the number, as Oracle compares it with
+-- DECODE's numbers) or a text default, DECODE of a number with one number, and DECODE of a text with six pairs and a
+-- default (the form's status).
+CREATE FUNCTION zensatro.nvl(value text, otherwise integer) RETURNS numeric LANGUAGE sql IMMUTABLE AS $$
+  SELECT coalesce(nullif(btrim(value), '')::numeric, otherwise)
+$$;
+CREATE FUNCTION zensatro.nvl(value text, otherwise text) RETURNS text LANGUAGE sql IMMUTABLE AS $$ SELECT coalesce(value, otherwise) $$;
+CREATE FUNCTION zensatro.decode(expr numeric, s1 integer, r1 text, otherwise text) RETURNS text LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr = s1 THEN r1 ELSE otherwise END
+$$;
+CREATE FUNCTION zensatro.decode(expr text, s1 text, r1 text, s2 text, r2 text, s3 text, r3 text, s4 text, r4 text,
+                                s5 text, r5 text, s6 text, r6 text, otherwise text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 THEN r1 WHEN expr IS NOT DISTINCT FROM s2 THEN r2
+              WHEN expr IS NOT DISTINCT FROM s3 THEN r3 WHEN expr IS NOT DISTINCT FROM s4 THEN r4
+              WHEN expr IS NOT DISTINCT FROM s5 THEN r5 WHEN expr IS NOT DISTINCT FROM s6 THEN r6 ELSE otherwise END
+$$;
+INSERT INTO zensatro.tblreason (nreasoncode, creason) VALUES (91, 'PHOTO NOT CLEAR'), (92, 'SIGNATURE MISSING');
+-- Two forms inwarded for clients not yet opened: one account opening form rejected for two reasons, one PAN card.
+INSERT INTO zensatro.tblclientinward (nserialno, cclientcode, cclientfirstname, naccounttype, cclientstatus, dentrydate,
+    cdoctype, crejectionid, cbranchcode, cmaker, cpannumber, nentrymethod) VALUES
+(9291, 'INW0091', 'MEERA', 1, 'R', current_date, 1, '91,92', 'BR01', 'CCMADMIN', 'ABCPM9291K', 1),
+(9292, 'INW0092', 'KIRAN', 1, 'I', current_date, 2, NULL, 'BR02', 'CCMADMIN', 'ABCPK9292K', 1);

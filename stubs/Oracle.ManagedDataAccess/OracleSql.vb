@@ -1,6 +1,7 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
-' project's SQL needs: ":name" binds, a quoted name in capitals (the unquoted name), "(+)" outer joins, a subquery in FROM without a name, '' as a DECODE default or a selected column is NULL, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
+' project's SQL needs: ":name" binds, a quoted name in capitals (the unquoted name), "(+)" outer joins, LISTAGG … WITHIN GROUP,
+' TABLE(CAST(MULTISET(SELECT LEVEL FROM DUAL CONNECT BY LEVEL <= n) AS type)) (the numbers 1 to n as column_value), a subquery in FROM without a name, '' as a DECODE default or a selected column is NULL, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
 ' (every link points at this database: table@link names the table in the schema of the link's user, user_db_links) and the names of packaged procedures. String
 ' literals, other quoted names and comments are left as they are.
 Imports System.Text
@@ -27,6 +28,10 @@ Namespace Oracle.ManagedDataAccess.Client
         Friend Links As Dictionary(Of String, String)
         ''' <summary>A name without its owner over a link: it is in the schema of the link's user.</summary>
         Private ReadOnly LinkedName As New Regex("(?<![\w$#.""])([A-Za-z_][\w$#]*)@([A-Za-z_][\w$#]*)")
+        Private ReadOnly ListAggStart As New Regex("(?<![\w.$#])LISTAGG\s*\(", RegexOptions.IgnoreCase)
+        Private ReadOnly WithinGroup As New Regex("^\s*WITHIN\s+GROUP\s*(\()\s*ORDER\s+BY\b", RegexOptions.IgnoreCase)
+        Private ReadOnly LevelTableStart As New Regex("(?<![\w.$#])TABLE\s*\(", RegexOptions.IgnoreCase)
+        Private ReadOnly LevelQuery As New Regex("^TABLE\s*\(\s*CAST\s*\(\s*MULTISET\s*\(\s*SELECT\s+LEVEL\s+FROM\s+DUAL\s+CONNECT\s+BY\s+LEVEL\s*<=\s*([\s\S]*)\)\s*AS\s+[\w$#.]+\s*\)\s*\)$", RegexOptions.IgnoreCase)
         Private ReadOnly OuterJoinMark As String = ChrW(3)
         Private ReadOnly OuterMark As New Regex("\(\s*\+\s*\)")
         Private ReadOnly MarkedColumn As New Regex("([A-Za-z_][\w$#]*)\s*\.\s*[A-Za-z_][\w$#]*\s*" & ChrW(3))
@@ -94,6 +99,8 @@ Namespace Oracle.ManagedDataAccess.Client
                 code = empty.Replace(code, Function(m) If(literals(CInt(m.Groups(2).Value)) = "''", m.Groups(1).Value & "NULL", m.Value))
             Next
             code = LinkedName.Replace(code, Function(m) If(Links IsNot Nothing AndAlso Links.ContainsKey(m.Groups(2).Value), Links(m.Groups(2).Value) & "." & m.Groups(1).Value, m.Value))
+            code = ListAggregates(code)
+            code = LevelTables(code)
             code = OuterJoins(code)
             code = NameSubqueries(code)
             For Each rw In Rewrites
@@ -106,6 +113,57 @@ Namespace Oracle.ManagedDataAccess.Client
                                           Return bindTo(m.Groups(1).Value, position - 1)
                                       End Function)
             Return Masked.Replace(code, Function(m) literals(CInt(m.Groups(1).Value)))
+        End Function
+
+        ''' <summary>The position after the parenthesis that closes the one opened at open.</summary>
+        Private Function AfterClose(code As String, open As Integer) As Integer
+            Dim depth As Integer = 0, j As Integer = open
+            Do
+                If code(j) = "("c Then depth += 1
+                If code(j) = ")"c Then depth -= 1
+                j += 1
+            Loop While depth > 0 AndAlso j < code.Length
+            Return j
+        End Function
+
+        ''' <summary>
+        ''' LISTAGG(value, separator) WITHIN GROUP (ORDER BY x) is PostgreSQL's string_agg(value, separator ORDER BY x)
+        ''' (without a separator, the values are joined with none).
+        ''' </summary>
+        Private Function ListAggregates(code As String) As String
+            Dim m = ListAggStart.Match(code)
+            While m.Success
+                Dim open = m.Index + m.Length - 1
+                Dim close = AfterClose(code, open)
+                Dim within = WithinGroup.Match(code.Substring(close))
+                If within.Success Then
+                    Dim orderOpen = close + within.Groups(1).Index
+                    Dim orderClose = AfterClose(code, orderOpen)
+                    Dim args = SplitTopLevel(code.Substring(open + 1, close - open - 2), Comma)
+                    Dim separator = If(args.Count > 1, args(1).Trim(), "''")
+                    code = code.Substring(0, m.Index) & "string_agg((" & args(0).Trim() & ")::text, " & separator & " ORDER BY " &
+                        code.Substring(close + within.Length, orderClose - 1 - close - within.Length) & ")" & code.Substring(orderClose)
+                End If
+                m = ListAggStart.Match(code, m.Index + 1)
+            End While
+            Return code
+        End Function
+
+        ''' <summary>
+        ''' The table of the numbers 1 to n that Oracle makes from CONNECT BY LEVEL (to split a list into its items) is a
+        ''' LATERAL subquery of generate_series, which may name the tables before it: its number is column_value.
+        ''' </summary>
+        Private Function LevelTables(code As String) As String
+            Dim m = LevelTableStart.Match(code)
+            While m.Success
+                Dim close = AfterClose(code, m.Index + m.Length - 1)
+                Dim inner = LevelQuery.Match(code.Substring(m.Index, close - m.Index))
+                If inner.Success Then
+                    code = code.Substring(0, m.Index) & "LATERAL (SELECT generate_series(1, " & inner.Groups(1).Value & ") AS column_value)" & code.Substring(close)
+                End If
+                m = LevelTableStart.Match(code, m.Index + 1)
+            End While
+            Return code
         End Function
 
         ''' <summary>

@@ -153,7 +153,10 @@ Public Class ReportsTests
                 {"mnurptutiuserlogon", "Machine IP", "127.0.0.2"},
                 {"mnuRptuserLoginDetails", "UserName", "OPERATOR1"},
                 {"mnuCDDClientAuditRpt", "New PAN Number", "ABCPR1234K"},
-                {"mnuRptInventory", "Form Number", "RPT0001"}}
+                {"mnuRptInventory", "Form Number", "RPT0001"},
+                {"mnurptageing", "Rejection Id", "PHOTO NOT CLEAR , SIGNATURE MISSING"},
+                {"mnurptInwardDetails", "Form Code", "INW0092"},
+                {"mnuUserOracleAudit", "ObjectName", "RPTUSER1"}}
         End Get
     End Property
 
@@ -168,6 +171,45 @@ Public Class ReportsTests
             Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Contains(value, Enumerable.Range(0, grid.RowCount).Select(Function(i) Convert.ToString(grid.GetRowCellValue(i, column))))
         End Using
+    End Sub
+
+    ''' <summary>Runs the program's LD_Execute on the test's own rows.</summary>
+    Private Shared Sub Execute(sql As String)
+        GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {sql})
+    End Sub
+
+    ''' <summary>The report items whose rows the test makes while it runs (a verified and an active client, a user who is
+    ''' no DBA, a group holding a menu and one of its roles): the SQL that makes them and removes them, and a column and
+    ''' value of the report's row.</summary>
+    Public Shared ReadOnly Property RptAllOwnRows As TheoryData(Of String, String, String, String, String)
+        Get
+            Return New TheoryData(Of String, String, String, String, String) From {
+                {"mnurptverify", "insert into tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, dverifydate) values (9901, 'RPT901', 'VERIFIED CLIENT', 1, 'V', current_date)",
+                 "delete from tblclmast where ncommonclientnumber = 9901", "CLIENTCODE", "RPT901"},
+                {"mnurptnverify", "insert into tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, daccountopendon) values (9902, 'RPT902', 'ACTIVE CLIENT', 1, 'A', current_date)",
+                 "delete from tblclmast where ncommonclientnumber = 9902", "CLIENTCODE", "RPT902"},
+                {"mnuUserlistReport", "insert into tblutiuser (cuserid, cusername, cuseridstatus, dcreateddate) values ('RPTUSER9', 'REPORT USER NINE', 'A', current_date)",
+                 "delete from tblutiuser where cuserid = 'RPTUSER9'", "UserName", "REPORT USER NINE"},
+                {"mnuRptUserGroupProfile", "insert into tblutigroup (cgroupid, cgroupname, cmenurole, nmenuroleindex) select 'RPTGRP', 'REPORT GROUP', 'M', nmenuindex from tblcmroleslookup where nroleindex = 1 union all select 'RPTGRP', 'REPORT GROUP', 'R', 1 from dual",
+                 "delete from tblutigroup where cgroupid = 'RPTGRP'", "Rights", "ADD"}}
+        End Get
+    End Property
+
+    <Theory, MemberData(NameOf(RptAllOwnRows))>
+    Public Sub CommonReportListsTheRowsItsMenuItemReports(item As String, insert As String, remove As String, column As String, value As String)
+        Execute(insert)
+        Try
+            Using menu = LoggedInMenu()
+                Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
+                CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
+                CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
+                Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmRefresh")))
+                Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Assert.Contains(value, Enumerable.Range(0, grid.RowCount).Select(Function(i) Convert.ToString(grid.GetRowCellValue(i, column))))
+            End Using
+        Finally
+            Execute(remove)
+        End Try
     End Sub
 
     <Fact>
