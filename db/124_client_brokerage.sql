@@ -33,15 +33,27 @@ BEGIN
     RETURN ldDate;
 END $$;
 
--- The clients' current L&D delivery and jobbing brokerage codes.
-CREATE TABLE zensatro.tblldcljobbingbrok (ncommonclientnumber numeric, cjobbingbrokcode varchar(4000));
-CREATE TABLE zensatro.tblldcldeliverybrok (ncommonclientnumber numeric, cdeliverybrokcode varchar(4000));
+-- The clients' current L&D jobbing, delivery, turnover and extra-charge codes, per firm, exchange, book type (group)
+-- and product, each valid up to a date; client brokerage updation keeps the rows by their ROWID (rowidtochar, db/116).
+CREATE TABLE zensatro.tblldcljobbingbrok (ncommonclientnumber numeric, cjobbingbrokcode varchar(4000),
+    cfirmnumber varchar(10), cexchcode varchar(10), cbooktype varchar(50), dvalidupto date, cgroupcode varchar(10),
+    nprouctcode numeric, rowid serial);
+CREATE TABLE zensatro.tblldcldeliverybrok (ncommonclientnumber numeric, cdeliverybrokcode varchar(4000),
+    cfirmnumber varchar(10), cexchcode varchar(10), cbooktype varchar(50), dvalidupto date, cgroupcode varchar(10),
+    nprouctcode numeric, rowid serial);
+CREATE TABLE zensatro.tblldclturnover (ncommonclientnumber numeric, cturnoverbrokcode varchar(4000),
+    cfirmnumber varchar(10), cexchcode varchar(10), cbooktype varchar(50), dvalidupto date, cgroupcode varchar(10),
+    nprouctcode numeric, rowid serial);
+CREATE TABLE zensatro.tblldclextracharges (ncommonclientnumber numeric, cextrachargescode varchar(4000),
+    cfirmnumber varchar(10), cexchcode varchar(10), cbooktype varchar(50), dvalidupto date, cgroupcode varchar(10),
+    nprouctcode numeric, rowid serial);
 
 -- The client tables as db/129_reports.sql defines them (it runs after this file).
 CREATE TABLE IF NOT EXISTS zensatro.tblclmast (ncommonclientnumber numeric);
 ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS cclientcode varchar(4000),
     ADD COLUMN IF NOT EXISTS cclientname varchar(4000), ADD COLUMN IF NOT EXISTS daccountopendon date,
-    ADD COLUMN IF NOT EXISTS naccounttype integer, ADD COLUMN IF NOT EXISTS cclientstatus varchar(1);
+    ADD COLUMN IF NOT EXISTS naccounttype integer, ADD COLUMN IF NOT EXISTS cclientstatus varchar(1),
+    ADD COLUMN IF NOT EXISTS cformstatus varchar(1);
 CREATE TABLE IF NOT EXISTS zensatro.tblldcldetails (ncommonclientnumber numeric);
 ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000),
     ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000), ADD COLUMN IF NOT EXISTS cowncode varchar(4000),
@@ -235,3 +247,24 @@ INSERT INTO zensatro.tblstockbrokcldetails (drequestdate, nbrokrequestnumber, cf
     cdeliverycurrbrokcode, cjobbingcurrbrokcode) VALUES
 (current_date - 1, 0, '', 2406, 'CCMADMIN', 0.25, 0.05, 0.15, 0.05, 'LONG STANDING', 'HO', ' ', ' ', ' ', ' ', ' ',
     'DEL015', 'JOB005', 'DEL025', 'JOB005');
+
+-- Client brokerage updation (frmClientBrokUpdation): a client's L&D firms (tblldclfirmnumber, with the back office's
+-- firm list ordered by its commodity flag) and, for client 2406 in firm 1, a jobbing code on the NSE normal book; the
+-- grids add a NIL row for each other book group of the firm (ldbo.exchgroup, db/118). The cheque details table as
+-- db/129_reports.sql defines it (a trading client's firm comes from it).
+CREATE TABLE zensatro.tblldclfirmnumber (ncommonclientnumber numeric, cfirmnumber varchar(10));
+ALTER TABLE zensatro.tblfirmcreation ADD COLUMN IF NOT EXISTS ncommodity numeric;
+CREATE OR REPLACE VIEW ldbo.tblfirmcreation AS SELECT * FROM zensatro.tblfirmcreation;
+CREATE TABLE IF NOT EXISTS zensatro.tblldclchqprdet (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldclchqprdet ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000);
+INSERT INTO zensatro.tblldclfirmnumber (ncommonclientnumber, cfirmnumber) VALUES (2406, '1');
+INSERT INTO zensatro.tblldclchqprdet (ncommonclientnumber, cfirmnumber) VALUES (2406, '1');
+INSERT INTO zensatro.tblldcljobbingbrok (ncommonclientnumber, cjobbingbrokcode, cfirmnumber, cexchcode, cbooktype,
+    dvalidupto, cgroupcode, nprouctcode) VALUES (2406, 'JOB01', '1', 'NSE', 'NORMAL', DATE '2999-12-31', 'N', 1);
+-- Oracle's DECODE of a value over six search/result pairs and a default, which its browse names (orafce's stop short
+-- of it): the result of the first search equal to the value, else the default.
+CREATE FUNCTION zensatro.decode(v anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text,
+    s4 anyelement, r4 text, s5 anyelement, r5 text, s6 anyelement, r6 text, d text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE v WHEN s1 THEN r1 WHEN s2 THEN r2 WHEN s3 THEN r3 WHEN s4 THEN r4 WHEN s5 THEN r5 WHEN s6 THEN r6 ELSE d END
+$$;

@@ -380,4 +380,26 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Client brokerage updation: Browse picks a client, whose L&D firm is chosen and whose grids show its codes per
+    ''' exchange, book type and product: the jobbing grid its own code (JOB01 on the NSE normal book) and NIL for the
+    ''' firm's other book group.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientBrokerageUpdationShowsAClientsBrokerage()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuClientBrokUpdation", shown)
+        Try
+            Dim found = OtherMastersTests.Click(screen, "Browse", pick:="CB2406")
+            Assert.True("CB2406" = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtclientcode").Text, String.Join("|", found))
+            Assert.Equal("1", CStr(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirm").EditValue))
+            Dim jobbing = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldjobbingbrokerage")
+            Dim codes = Enumerable.Range(0, jobbing.RowCount).Select(Function(r) CStr(jobbing.GetRowCellValue(r, "CBOOKTYPE")).Trim() & ":" & CStr(jobbing.GetRowCellValue(r, "CJOBBINGBROKCODE")).Trim()).ToList()
+            Assert.Equal({"NORMAL:JOB01", "TRADE FOR TRADE:NIL"}, codes)
+            Assert.Equal(2, Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwlddeliverybrokerage").RowCount)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
 End Class
