@@ -9,11 +9,11 @@ Partial Public Class frmBrokVariation
     Dim blnclose As Boolean
     Dim objclsmasterother As New TORVEDOR.clsMasterother
     ''' <summary>
-    ''' Every close attempt is cancelled while blnclose is False, so the form cannot close until
-    ''' that flag has been set to True.
+    ''' Every close attempt is cancelled until Escape's close (blnclose) or the Exit button
+    ''' (mbExitConfirmed) has been confirmed.
     ''' </summary>
     Private Sub FromClosing(Sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If blnclose = False Then
+        If blnclose = False AndAlso Not mbExitConfirmed Then
             e.Cancel = True
         Else
             SetWorkingSet()

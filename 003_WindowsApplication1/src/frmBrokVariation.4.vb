@@ -92,7 +92,7 @@ Partial Public Class frmBrokVariation
         Return lcRetStr
 
     End Function
-    Private Sub cmdExit_Click(sender As Object, e As EventArgs)
+    Private Sub cmdExit_Click(sender As Object, e As EventArgs) Handles cmdexit.Click
         Dim prmptResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(StringTable.GetString(1800114), StringTable.GetString(1127371) & Text, MessageBoxButtons.YesNo)
         If prmptResult = DialogResult.Yes Then
             ' The flag is set before Close().
@@ -146,7 +146,7 @@ Partial Public Class frmBrokVariation
         End Try
     End Sub
 
-    Private Sub cmdsave_Click(sender As Object, e As EventArgs)
+    Private Sub cmdsave_Click(sender As Object, e As EventArgs) Handles cmdsave.Click
 
         Dim Counter As Integer = 0
         Dim lcname As String = ""

@@ -363,20 +363,29 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
     ''' <summary>
-    ''' Brokerage variation (another program's screen) opens from its menu item with only its firm input open; its lists
-    ''' are TORVEDOR's getBrokerageVariation (the hidden string table) and its save another program's web service.
+    ''' Brokerage variation (another program's screen) opens from its menu item with only its firm input open, and Exit
+    ''' closes it after its question; its lists are TORVEDOR's getBrokerageVariation (the hidden string table) and its
+    ''' save another program's web service.
     ''' </summary>
     <Fact>
     Public Sub BrokerageVariationOpensFromItsMenuItem()
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu("mnuBrokVariation", shown)
+        Dim menu = CType(screen.MdiParent, WindowsApplication1.frmMenu)
         Try
             Assert.Equal("frmBrokVariation", screen.GetType().Name)
             Assert.True(screen.Visible, String.Join("|", shown))
             Assert.Empty(shown)
             Assert.False(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leExchange").Enabled)
+            ' Exit asks first, then closes the screen.
+            Dim asked = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdexit").PerformClick())
+            Assert.Single(asked)
+            Assert.False(screen.Visible)
         Finally
-            Close(screen)
+            LoginTests.Answering(Sub()
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
         End Try
     End Sub
 
