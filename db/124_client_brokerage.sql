@@ -220,7 +220,8 @@ BEGIN
   END LOOP;
   oresult := '99' || n || ' Record(s) Verified Successfully';
 END $$;
-INSERT INTO zensatro.tblccmbrokmast (cbrokcode, cbrokname, cstatus, cfirmnumber) VALUES ('NB2402', 'NORMAL SLAB 24 B', 'I', 'F01');
+INSERT INTO zensatro.tblccmbrokmast (cbrokcode, cbrokname, cstatus, cfirmnumber) VALUES ('NB2402', 'NORMAL SLAB 24 B', 'I', 'F01'),
+('NB2403', 'NORMAL SLAB 24 C', 'I', 'F01');
 
 -- Brokerage reduction passing by a branch head: the user CBBRHEAD (password Brhead24), designation BR, of branch HO,
 -- a database login as every user is (made afresh: the server keeps logins, the database's grants go with it), with

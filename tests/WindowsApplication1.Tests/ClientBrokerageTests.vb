@@ -253,9 +253,14 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
-    ''' <summary>Brokerage slab verify saves: the code ticked goes by file and FTP to SP_BROKERAGEVERIFY, which verifies it.</summary>
-    <Fact>
-    Public Sub BrokerageSlabVerifyVerifiesACode()
+    ''' <summary>
+    ''' Brokerage slab verify saves: the code ticked Verify (Reject) goes by file and FTP to SP_BROKERAGEVERIFY, which
+    ''' verifies (rejects) it, and it leaves the list.
+    ''' </summary>
+    <Theory>
+    <InlineData("NB2402", "NVERIFY", "V")>
+    <InlineData("NB2403", "NREJECT", "R")>
+    Public Sub BrokerageSlabVerifyVerifiesOrRejectsACode(code As String, tick As String, status As String)
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu("mnuBrokslabverify", shown)
         Try
@@ -267,12 +272,12 @@ Public Class ClientBrokerageTests
                                          Raise(type, "OnValidated", EventArgs.Empty)
                                          Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
                                      End Sub)
-                grid.SetRowCellValue(grid.LocateByValue("CBROKCODE", "NB2402"), "NVERIFY", 1D)
+                grid.SetRowCellValue(grid.LocateByValue("CBROKCODE", code), tick, 1D)
                 Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
                 Assert.Contains("brokerageverify.csv", ftp.Received)
                 Assert.Contains(saved, Function(text) text.Contains("Successfully"))
-                Assert.Equal("V", OtherMastersTests.Rows("select cstatus from tblccmbrokmast where cbrokcode = 'NB2402'").Rows(0)(0))
-                Assert.True(grid.LocateByValue("CBROKCODE", "NB2402") < 0)
+                Assert.Equal(status, OtherMastersTests.Rows("select cstatus from tblccmbrokmast where cbrokcode = '" & code & "'").Rows(0)(0))
+                Assert.True(grid.RowCount = 0 OrElse grid.LocateByValue("CBROKCODE", code) < 0)
             End Using
         Finally
             Close(screen)
