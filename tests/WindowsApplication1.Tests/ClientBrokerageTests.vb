@@ -253,6 +253,28 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
+    ''' <summary>Modified brokerage client verification: a grid with only Reject ticked is nothing to save; the screen says so and sends nothing.</summary>
+    <Fact>
+    Public Sub ClientVerificationWithOnlyARejectSavesNothing()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuclverifyforbrokmodification", shown)
+        Try
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBrokVerifyClient")
+                LoginTests.Answering(Sub()
+                                         Raise(Field(Of DevExpress.XtraEditors.DateEdit)(screen, "ddptodt"), "OnValidated", EventArgs.Empty)
+                                         Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                     End Sub)
+                grid.SetRowCellValue(grid.LocateByValue("CLDOWNCODE", "OWN2401"), "NREJECT", 1D)
+                Assert.Contains("No Records to save", OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick()))
+                Assert.Empty(ftp.Received)
+                Assert.Equal("I", OtherMastersTests.Rows("select cstatus from tblldbrokclmast where cldowncode = 'OWN2401'").Rows(0)(0))
+            End Using
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Brokerage slab verify saves: the code ticked Verify (Reject) goes by file and FTP to SP_BROKERAGEVERIFY, which
     ''' verifies (rejects) it, and it leaves the list.
