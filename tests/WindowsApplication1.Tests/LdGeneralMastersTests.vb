@@ -144,10 +144,11 @@ Public Class LdGeneralMastersTests
         Dim menu = LoggedInMenu()
         Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldDepositoryMast", Any).GetValue(menu)
         Try
-            Replying("OK", Sub()
-                               item.PerformClick()
-                               Application.DoEvents()
-                           End Sub)
+            ' It opens on the participants there are (its load reads the first).
+            Assert.Empty(Replying("OK", Sub()
+                                            item.PerformClick()
+                                            Application.DoEvents()
+                                        End Sub))
             Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLDDepositoryMaster")
 
             ' Add for both firms; an empty name first gets the screen's own message.
@@ -186,8 +187,9 @@ Public Class LdGeneralMastersTests
             grid = Rows(Field(screen, "grConDepository"))
             Assert.Equal(1, grid.Select("[DP Code] = 'IN300999' AND [Depository Name] = 'Renamed Participant'").Length)
 
-            ' Delete it from the firm shown.
-            Navigate(screen, "|<")
+            ' Delete it from the firm shown (the navigator's last row is one of its firms).
+            Navigate(screen, ">|")
+            Assert.Equal("IN300999", Field(screen, "cTxtDpCode").Text)
             Assert.Contains("ZENSATRO -Depository Master:  Record Deleted Successfully", Click(screen, "Delete", "Yes"))
             Assert.Single(Rows(Field(screen, "grConDepository")).Select("[DP Code] = 'IN300999'"))
         Finally
