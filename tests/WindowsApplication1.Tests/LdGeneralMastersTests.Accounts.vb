@@ -70,6 +70,10 @@ Partial Public Class LdGeneralMastersTests
             Assert.Equal("1 Dalal Street", Field(screen, "ctxtAddress1").Text)
             Assert.Equal("suspense@ccm.example", Field(screen, "ctxtEmailID").Text)
             Assert.Equal(2, banks.RowCount)
+            ' Browse finds it too (the user double-clicks its row).
+            Field(screen, "ctxtAcName").Text = ""
+            Assert.Contains("Setup Accounts: SUSP01", press("Browse", "SUSP01"))
+            Assert.Equal("SUSPENSE ACCOUNT", Field(screen, "ctxtAcName").Text)
 
             ' The same code again for firm 1, which has it: the procedure refuses it; Escape leaves the add.
             press("Add", "OK")
