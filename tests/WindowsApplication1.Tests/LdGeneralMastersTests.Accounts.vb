@@ -75,10 +75,12 @@ Partial Public Class LdGeneralMastersTests
             Assert.Contains("Setup Accounts: SUSP01", press("Browse", "SUSP01"))
             Assert.Equal("SUSPENSE ACCOUNT", Field(screen, "ctxtAcName").Text)
 
-            ' The same code again for firm 1, which has it: the procedure refuses it; Escape leaves the add.
+            ' The same code again for firm 1, which has it: leaving the code field says so, and the procedure refuses it; Escape
+            ' leaves the add.
             press("Add", "OK")
             Field(screen, "ccboFirmnumber").EditValue = "1"
             Field(screen, "ctxtAcCode").Text = "SUSP01"
+            Assert.Contains(Handle(screen, "ctxtAcCode_Validating", "OK", Field(screen, "ctxtAcCode"), New System.ComponentModel.CancelEventArgs()), Function(m) m.EndsWith(": Account Code Already Exists For Firm 1,"))
             Field(screen, "ctxtAcName").Text = "AGAIN"
             Field(screen, "ctxtcChequeName").Text = "AGAIN"
             Assert.Contains(press("Save", "Yes"), Function(m) m.EndsWith(": Account Code SUSP01 already exists."))
