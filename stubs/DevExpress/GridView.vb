@@ -288,8 +288,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim colIndex = If(_focusedColumn IsNot Nothing, Dgv.Columns.Cast(Of DataGridViewColumn).FirstOrDefault(Function(c) c.Tag Is _focusedColumn)?.Index, Nothing)
                 Dgv.CurrentCell = Dgv(If(colIndex, Dgv.FirstDisplayedCell?.ColumnIndex).GetValueOrDefault(0), _focused)
             Catch ex As InvalidOperationException
-            Catch ex As ArgumentOutOfRangeException
-                ' Mono's grid of a page not shown yet may not hold a row just added to its list.
             Finally
                 _syncing = False
             End Try
@@ -577,8 +575,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             If rows Is Nothing Then Return
             Dim view = TryCast(rows, DataView)
             If view IsNot Nothing Then
-                Dim rv = view.AddNew()
-                rv.EndEdit()
+                ' Added to the table at once (not as the view's pending new row), so a bound grid gets one row added.
+                view.Table.Rows.Add(view.Table.NewRow())
             ElseIf TypeOf rows Is IBindingList Then
                 DirectCast(rows, IBindingList).AddNew()
             End If

@@ -142,8 +142,9 @@ Public Class ClientMasterTests
         Return Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(Member(Of Control)(screen, tab), name)
     End Function
 
-    ''' <summary>Enters a row on a tab's grid as the user does: its new row, then its cells (field, value, ...).</summary>
+    ''' <summary>Enters a row on a tab's grid as the user does: the tab, its new row, then its cells (field, value, ...).</summary>
     Private Shared Sub AddRow(screen As Form, tab As String, view As String, ParamArray cells As String())
+        Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "TabControl").SelectedTabPage = CType(Member(Of Control)(screen, tab).Parent, DevExpress.XtraTab.XtraTabPage)
         Dim rows = Grid(screen, tab, view)
         Assert.True(rows.OptionsBehavior.Editable)
         rows.AddNewRow()
