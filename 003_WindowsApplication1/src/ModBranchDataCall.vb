@@ -200,9 +200,9 @@ Module ModBranchDataCall
         CheckCommunicationStatus()
         loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, ServiceParameters(p_Parameter), p_CalledFrom, EncryptedQueries(pTempTables), pcErrMessage, BranchConnString)
 
-        ' Codes 99, 97, 96 and 95 all carry a result to unpack, as does the OK of the service's status. Any other code
-        ' returns Nothing.
-        If pcErrMessage.ToString.Substring(0, 2) = "OK" Or pcErrMessage.ToString.Substring(0, 2) = "99" Or pcErrMessage.ToString.Substring(0, 2) = "97" Or pcErrMessage.ToString.Substring(0, 2) = "96" Or pcErrMessage.ToString.Substring(0, 2) = "95" Then
+        ' Codes 99, 97, 96 and 95 all carry a result to unpack, as does the OK of the service's status and any answer to a
+        ' call in mode 0, which the service answers with its tables and a status of its own. Any other code returns Nothing.
+        If p_CalledFrom = 0 Or pcErrMessage.ToString.Substring(0, 2) = "OK" Or pcErrMessage.ToString.Substring(0, 2) = "99" Or pcErrMessage.ToString.Substring(0, 2) = "97" Or pcErrMessage.ToString.Substring(0, 2) = "96" Or pcErrMessage.ToString.Substring(0, 2) = "95" Then
             loZipFileOpClient = New ZipFileOperation_Client()
             Try
                 ldsTemp = loZipFileOpClient.ZipFileAsDataSet(loZipFileDetail)

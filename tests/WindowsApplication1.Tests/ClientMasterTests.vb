@@ -414,8 +414,10 @@ Public Class ClientMasterTests
                     Assert.StartsWith("Err", reply)
                     Assert.Equal("ZENSATRO - PAN Verify", shown.Last())
                     Assert.Equal("", answer)
-                    ' The client's save goes through the service's procedure call.
+                    ' The client's save goes through the service's procedure call, and the client found again shows its grids' rows.
                     Assert.Equal({"Client T22BR Saved Successfully"}, EnterNewClient(screen, "T22BR"))
+                    Press(screen, Keys.Control Or Keys.E, "T22BR")
+                    Assert.Equal({"F22/T22BR", "F23/T22BRB"}, Rows(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "CTXTMFBROKERCODE"))
                 Finally
                     Close(screen, menu)
                 End Try
