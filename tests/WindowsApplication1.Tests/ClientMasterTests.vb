@@ -142,8 +142,9 @@ Public Class ClientMasterTests
         Return Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(Member(Of Control)(screen, tab), name)
     End Function
 
-    ''' <summary>Enters a row on a tab's grid as the user does: its new row, then its cells (field, value, ...).</summary>
+    ''' <summary>Enters a row on a tab's grid as the user does: the tab, its new row, then its cells (field, value, ...).</summary>
     Private Shared Sub AddRow(screen As Form, tab As String, view As String, ParamArray cells As String())
+        Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "TabControl").SelectedTabPage = CType(Member(Of Control)(screen, tab).Parent, DevExpress.XtraTab.XtraTabPage)
         Dim rows = Grid(screen, tab, view)
         Assert.True(rows.OptionsBehavior.Editable)
         rows.AddNewRow()
@@ -413,8 +414,10 @@ Public Class ClientMasterTests
                     Assert.StartsWith("Err", reply)
                     Assert.Equal("ZENSATRO - PAN Verify", shown.Last())
                     Assert.Equal("", answer)
-                    ' The client's save goes through the service's procedure call.
+                    ' The client's save goes through the service's procedure call, and the client found again shows its grids' rows.
                     Assert.Equal({"Client T22BR Saved Successfully"}, EnterNewClient(screen, "T22BR"))
+                    Press(screen, Keys.Control Or Keys.E, "T22BR")
+                    Assert.Equal({"F22/T22BR", "F23/T22BRB"}, Rows(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "CTXTMFBROKERCODE"))
                 Finally
                     Close(screen, menu)
                 End Try
