@@ -42,3 +42,11 @@ CREATE TABLE zensatro.exchangelistreporting (kode varchar(10), deskripsi varchar
 INSERT INTO zensatro.exchangelistreporting (kode, deskripsi, ljk_code) VALUES ('NSE', 'National Stock Exchange', 'L1'), ('BSE', 'Bombay Stock Exchange', 'L2');
 CREATE TABLE zensatro.ffiflagreporting (kode varchar(10), deskripsi varchar(100));
 INSERT INTO zensatro.ffiflagreporting (kode, deskripsi) VALUES ('Y', 'FFI'), ('N', 'Not FFI');
+
+-- The short code lists and countries of the FATCA tab's corporate service and country of birth look-ups
+-- (UsrFATCADet.5); a row with d_upd set is withdrawn.
+CREATE TABLE zensatro.ccm_codes_sht_lists (cdsh varchar(40), cds varchar(10), cds_desc varchar(100), d_upd date);
+INSERT INTO zensatro.ccm_codes_sht_lists (cdsh, cds, cds_desc) VALUES
+  ('ZENSATRO_LOV_FATCA_CORP_SRVCE', '01', 'Public Sector'), ('ZENSATRO_LOV_FATCA_CORP_SRVCE', '02', 'Private Sector');
+CREATE TABLE zensatro.ccm_countrys (ctr_code varchar(5), ctr_desc varchar(60), d_upd date);
+INSERT INTO zensatro.ccm_countrys (ctr_code, ctr_desc, d_upd) VALUES ('IN', 'India', NULL), ('US', 'United States', NULL), ('XX', 'Withdrawn', DATE '2020-01-01');

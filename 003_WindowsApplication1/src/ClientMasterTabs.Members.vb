@@ -34,3 +34,23 @@ Friend Module ClientMasterFatcaScope
         Return clsCore.GetDataTable(pcSql, pcDb1, pcDb2, pcUser, pcError, pnScope)
     End Function
 End Module
+
+''' <summary>The other program's connection settings and helpers that the FATCA tab's corporate service and country
+''' of birth look-ups (UsrFATCADet.5) pass: its queries go unencrypted (On_Vpd_Sql 0) over this program's own
+''' connection (its user list is UsrFATCADet.3's dbUser), and its errors to this program's error handler.</summary>
+Friend Module ClientMasterFatcaVpd
+    Friend subFormMode As String = ""
+    Friend On_Vpd_Sql As Integer
+    Friend VpdSqlToken As String = ""
+    Friend DBPassword As String = ""
+    Friend DBSource As String() = {""}
+
+    ''' <summary>The query's rows through this program's LD_DataTable; a query that fails gives its error in pcError and no rows.</summary>
+    Friend Function DBQuery(ByVal pcSql As String, ByVal paUser As String(), ByVal pcPassword As String, ByVal pcSource As String, ByRef pcError As String, ByVal pnVpd As Integer) As DataTable
+        Return clsCore.GetDataTable(pcSql, paUser(0), pcPassword, pcSource, pcError, pnVpd)
+    End Function
+
+    Friend Sub CommonFormError(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+End Module

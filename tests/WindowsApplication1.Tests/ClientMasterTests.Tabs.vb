@@ -124,7 +124,8 @@ Partial Public Class ClientMasterTests
 
     ''' <summary>The FATCA tab's look-ups fill their lists as the tab comes up: status and entity (UsrFATCADet.9) from the
     ''' code lists (cfmaster), the status showing its code and keeping its description, the entity its description;
-    ''' exchange and FFI flag (UsrFATCADet.3) from their reporting lists.</summary>
+    ''' exchange and FFI flag (UsrFATCADet.3) from their reporting lists, country of birth and corporate service
+    ''' (UsrFATCADet.5) from the country and short code lists.</summary>
     <Fact>
     Public Sub FatcaTabLooksUpStatusAndEntity()
         LogIn()
@@ -149,6 +150,12 @@ Partial Public Class ClientMasterTests
             exchange.EditValue = "BSE"
             Assert.Equal("BSE-Bombay Stock Exchange", exchange.Text)
             Assert.Equal(2, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrFATCADet", "leFatcaFFIFlag").Properties.DataSource, DataView).Count)
+            ' Country of birth and corporate service (UsrFATCADet.5) list what is not withdrawn and keep the code.
+            Dim country = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrFATCADet", "leFatcaCountryofBirth")
+            Assert.Equal(2, CType(country.Properties.DataSource, DataView).Count)
+            country.EditValue = "IN"
+            Assert.Equal("India", country.Text)
+            Assert.Equal(2, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrFATCADet", "leFatcaCorporateService").Properties.DataSource, DataView).Count)
         Finally
             Close(screen, menu)
         End Try
