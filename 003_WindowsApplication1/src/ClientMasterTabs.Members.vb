@@ -54,3 +54,12 @@ Friend Module ClientMasterFatcaVpd
         CatchOperations(ex, frm)
     End Sub
 End Module
+
+''' <summary>The other program's session defaults that the special tab's checks (UsrSpecDet.4) read: the signed-in user.</summary>
+Friend NotInheritable Class SpGDefault
+    Friend Shared ReadOnly Property UserID As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+End Class

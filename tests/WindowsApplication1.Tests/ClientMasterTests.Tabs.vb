@@ -160,4 +160,32 @@ Partial Public Class ClientMasterTests
             Close(screen, menu)
         End Try
     End Sub
+
+    ''' <summary>The special tab (UsrSpecDet, shown for the SYDALIA entity) frees the power of attorney holder's fields
+    ''' while its flag is ticked and the suitability rating while the suitability check is (UsrSpecDet.4).</summary>
+    <Fact>
+    Public Sub SpecialTabFlagsFreeTheirFields()
+        Dim legal = CType(Setting("gstrlegal").GetValue(Nothing), String())
+        legal(16) = "SYDALIA"
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Dim poaName = Field(screen, "loUsrSpecDetails", "ctxtutipoaname")
+            Dim rating = Field(screen, "loUsrSpecDetails", "spnedutisutabilityrating")
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrSpecDetails", "chkutipoaflag").Checked = True)
+            Assert.True(poaName.Enabled)
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrSpecDetails", "chkutipoaflag").Checked = False)
+            Assert.False(poaName.Enabled)
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrSpecDetails", "chkutisuitabilitycheck").Checked = True)
+            Assert.True(rating.Enabled)
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrSpecDetails", "chkutisuitabilitycheck").Checked = False)
+            Assert.False(rating.Enabled)
+        Finally
+            Close(screen, menu)
+            legal(16) = ""
+        End Try
+    End Sub
 End Class
