@@ -50,3 +50,12 @@ INSERT INTO zensatro.ccm_codes_sht_lists (cdsh, cds, cds_desc) VALUES
   ('ZENSATRO_LOV_FATCA_CORP_SRVCE', '01', 'Public Sector'), ('ZENSATRO_LOV_FATCA_CORP_SRVCE', '02', 'Private Sector');
 CREATE TABLE zensatro.ccm_countrys (ctr_code varchar(5), ctr_desc varchar(60), d_upd date);
 INSERT INTO zensatro.ccm_countrys (ctr_code, ctr_desc, d_upd) VALUES ('IN', 'India', NULL), ('US', 'United States', NULL), ('XX', 'Withdrawn', DATE '2020-01-01');
+
+-- The other program's agents, dealers and DSTs (by category), branches and franchisees, whose names the NORBENO tab
+-- looks up by code (UsrNORBENODet.vb).
+CREATE TABLE zensatro.dsttable (dstcode varchar(20), dstname varchar(100), dstcategory varchar(20));
+INSERT INTO zensatro.dsttable (dstcode, dstname, dstcategory) VALUES ('A22', 'ASHA AGENCIES', 'AGENT'), ('D22', 'DEV DEALERS', 'DEALER');
+CREATE TABLE zensatro.branchinfo (branchcode varchar(20), branchname varchar(100));
+INSERT INTO zensatro.branchinfo (branchcode, branchname) VALUES ('B22', 'PUNE CAMP');
+CREATE TABLE zensatro.franchisee_details (franchisee_code varchar(20), franchisee_name varchar(100));
+INSERT INTO zensatro.franchisee_details (franchisee_code, franchisee_name) VALUES ('F22', 'FRANCHISE ONE');

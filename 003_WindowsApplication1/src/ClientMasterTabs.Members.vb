@@ -63,3 +63,24 @@ Friend NotInheritable Class SpGDefault
         End Get
     End Property
 End Class
+
+''' <summary>The other program's connection settings that the NORBENO tab's code look-ups (UsrNORBENODet.vb) pass, and
+''' the search it names for the document proof list: its queries go over this program's own connection.</summary>
+Friend Module ClientMasterNorbenoGlobals
+    Friend gstrServerName As String = ""
+    Friend gstrServerPwd As String = ""
+    Friend gstrDatabaseName As String() = {""}
+    Friend gstrSQLQuery As String = ""
+
+    ''' <summary>The query's rows through this program's LD_DataTable; a query that fails gives its error in pcMessage and no rows.</summary>
+    Friend Function GetAnyTable(ByVal pcSql As String, ByVal pcServer As String, ByVal pcPassword As String, ByVal pcDatabase As String, ByRef pcMessage As String, ByVal poForm As Object) As DataTable
+        Return clsCore.GetDataTable(pcSql, pcServer, pcPassword, pcDatabase, pcMessage, 0)
+    End Function
+End Module
+
+''' <summary>The other program's common helpers that the NORBENO tab calls: its error log is this program's error handler.</summary>
+Friend NotInheritable Class CommonModule
+    Friend Shared Sub LogException(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+End Class

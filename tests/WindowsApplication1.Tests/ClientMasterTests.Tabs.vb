@@ -188,4 +188,39 @@ Partial Public Class ClientMasterTests
             legal(16) = ""
         End Try
     End Sub
+
+    ''' <summary>The NORBENO tab (shown for the NORBENO entity) names the agent, dealer, branch and franchisee of the code
+    ''' the user gives as the user leaves its box (UsrNORBENODet.vb); an agent code that is a dealer's names no one.</summary>
+    <Fact>
+    Public Sub NorbenoTabNamesTheCodesGiven()
+        Dim legal = CType(Setting("gstrlegal").GetValue(Nothing), String())
+        legal(16) = "NORBENO"
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Dim validating = GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim leave = Function(code As String, value As String, name As String) As String
+                        Dim box = Field(Of DevExpress.XtraEditors.GridLookUpEdit)(screen, "loUsrNORBENODetails", code)
+                        box.EditValue = value
+                        Assert.Empty(LoginTests.Answering(Sub() validating.Invoke(box, {New System.ComponentModel.CancelEventArgs()})))
+                        Return Field(screen, "loUsrNORBENODetails", name).Text
+                    End Function
+        ' The tab looks codes up once the company's details are read (SetCompanydetails, as the exports do).
+        Dim companyName = Program.GetType("WindowsApplication1.generalmodule").GetField("gcCompanyName")
+        Dim company = companyName.GetValue(Nothing)
+        companyName.SetValue(Nothing, "CCM")
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Assert.Equal("", leave("geAgentCode", "D22", "ctxtidbiagentname"))
+            Assert.Equal("ASHA AGENCIES", leave("geAgentCode", "A22", "ctxtidbiagentname"))
+            Assert.Equal("DEV DEALERS", leave("geDealerCode", "D22", "ctxtDealerName"))
+            Assert.Equal("PUNE CAMP", leave("geAccessBranch", "B22", "ctxtAccessBranch"))
+            Assert.Equal("FRANCHISE ONE", leave("geFranchiseeCode", "F22", "ctxtFranchiseeName"))
+        Finally
+            Close(screen, menu)
+            legal(16) = ""
+            companyName.SetValue(Nothing, company)
+        End Try
+    End Sub
 End Class
