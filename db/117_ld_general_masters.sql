@@ -223,3 +223,103 @@ BEGIN
     oresult := 'ORA-20001: Unknown action ' || coalesce(icuact, '');
   END IF;
 END $$;
+
+-- Exchange master (FrmLdExchangeCreation): an exchange's settings in each firm; the screen's check for a code that
+-- exists reads its CODE column. Its save hands sp_ldexchangecreation the "NAME=value" fields in the screen's order,
+-- the action as CCATEGORY ("I" add, "U" change, "D" delete for the listed firms).
+CREATE TABLE ldbo.tblexchangecreation (
+  firmnumber varchar(10), code varchar(10), cexchangename varchar(60), coperationtype varchar(10), cdownloadcode varchar(20),
+  cwapoption varchar(10), csegmentpermitted varchar(20), norderpreference numeric, nmarginpreference numeric,
+  cftexchangecode varchar(20), cftapiexchangecode varchar(20), ccccmcode varchar(10), cmembershipcode varchar(20),
+  cclearingcode varchar(20), PRIMARY KEY (firmnumber, code));
+GRANT ALL ON ldbo.tblexchangecreation TO dba;
+
+CREATE PROCEDURE zensatro.sp_ldexchangecreation(OUT oresult varchar, IN icuseraction varchar, IN icfirmnumber varchar,
+  IN icfirmcode varchar, IN icode varchar, IN icexchangename varchar, IN icoperationtype varchar, IN icdownloadcode varchar,
+  IN icwapoption varchar, IN icsegmentpermitted varchar, IN inorderpreference varchar, IN inmarginpreference varchar,
+  IN icftexchangecode varchar, IN iccategory varchar, IN icftapiexchangecode varchar, IN icccccmcode varchar,
+  IN icmembershipcode varchar, IN icclearingcode varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms varchar[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '');
+  n integer;
+BEGIN
+  IF cardinality(firms) = 0 THEN oresult := '98 Select a firm.'; RETURN; END IF;
+  IF iccategory = 'I' THEN
+    IF EXISTS (SELECT 1 FROM ldbo.tblexchangecreation WHERE code = icode AND firmnumber = ANY (firms)) THEN
+      oresult := '98 Exchange Code ' || icode || ' already exists for the firm.'; RETURN;
+    END IF;
+    INSERT INTO ldbo.tblexchangecreation
+      SELECT f, icode, icexchangename, icoperationtype, icdownloadcode, icwapoption, icsegmentpermitted,
+             nullif(trim(inorderpreference), '')::numeric, nullif(trim(inmarginpreference), '')::numeric, icftexchangecode,
+             icftapiexchangecode, icccccmcode, icmembershipcode, icclearingcode
+      FROM unnest(firms) f;
+    oresult := '99~Saved Successfully.';
+  ELSIF iccategory = 'U' THEN
+    UPDATE ldbo.tblexchangecreation SET cexchangename = icexchangename, coperationtype = icoperationtype,
+      cdownloadcode = icdownloadcode, cwapoption = icwapoption, csegmentpermitted = icsegmentpermitted,
+      norderpreference = nullif(trim(inorderpreference), '')::numeric, nmarginpreference = nullif(trim(inmarginpreference), '')::numeric,
+      cftexchangecode = icftexchangecode, cftapiexchangecode = icftapiexchangecode, ccccmcode = icccccmcode,
+      cmembershipcode = icmembershipcode, cclearingcode = icclearingcode
+    WHERE code = icode AND firmnumber = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN '98 No such exchange for the selected firms.' ELSE '99~Updated Successfully.' END;
+  ELSIF iccategory = 'D' THEN
+    DELETE FROM ldbo.tblexchangecreation WHERE code = icode AND firmnumber = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN '98 No such exchange for the selected firms.' ELSE '99~Deleted Successfully.' END;
+  ELSE
+    oresult := '98 Unknown action ' || coalesce(iccategory, '');
+  END IF;
+END $$;
+
+-- Sub-group master (frmLdSubgroupmaster): its check for a code that exists reads the sub-groups here. Its branches
+-- and interest accounts come from the hidden string table, so its save (SP_LDSUBGROUPMASTER) stops before the call.
+CREATE TABLE ldbo.tblsubgroupmaster (
+  cfirmnumber varchar(10), csubgroupcode varchar(10), csubgroupname varchar(60), cbranchcode varchar(10),
+  caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100), ccity varchar(30), npincode numeric(6),
+  cstate varchar(30), ccountry varchar(30), cinterestac varchar(20));
+GRANT ALL ON ldbo.tblsubgroupmaster TO dba;
+
+-- Account group master (frmLDAccGroupMaster, another program's screen): its groups in each firm (acprcode, the firm
+-- as ldprdmast names it), with their level (seperator: 1 top, 2 second, 0 none) and the group above them; the
+-- screen's check for a code that exists reads them as Accountgroup(Code), its navigator the groups' map, and its
+-- level look-ups clear the L&D client's group (LDMASTER), as their given SQL reads.
+CREATE TABLE zensatro.ldmthic_accgroupmast (
+  acprcode varchar(10), accgroupcode varchar(20), description varchar(100), active varchar(1) DEFAULT 'Y',
+  seperator varchar(1), seperatorval varchar(20), PRIMARY KEY (acprcode, accgroupcode));
+CREATE VIEW zensatro.accountgroup AS
+  SELECT accgroupcode AS code, description, seperator, seperatorval, acprcode AS plant_firmnos FROM zensatro.ldmthic_accgroupmast;
+CREATE TABLE zensatro.ldmthic_accgroupmap (scrorg_code varchar(20), scrfullname varchar(100), sda_id varchar(20));
+CREATE TABLE zensatro.ldmaster (accgroupcode varchar(20));
+GRANT ALL ON zensatro.ldmthic_accgroupmast, zensatro.accountgroup, zensatro.ldmthic_accgroupmap, zensatro.ldmaster TO dba;
+
+-- The other program's save: the master's key, then its fields; for the account groups ('acsegcode'): the firms
+-- ("~"-joined), the group's code, its description, the group above it, its level and the action (I add, U change the
+-- description, D delete). It replies "OK|message" or "Error: reason.".
+CREATE PROCEDURE zensatro.msp_insertwithactualvalue(OUT oresult varchar, IN ikey varchar, IN ifirms varchar, IN icode varchar,
+  IN idescription varchar, IN iupper varchar, IN ilevel varchar, IN iaction varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms varchar[] := array_remove(string_to_array(trim(coalesce(ifirms, '')), '~'), '');
+  n integer;
+BEGIN
+  IF ikey IS DISTINCT FROM 'acsegcode' THEN oresult := 'Error: Unknown master ' || coalesce(ikey, '') || '.'; RETURN; END IF;
+  IF cardinality(firms) = 0 THEN oresult := 'Error: Select a firm.'; RETURN; END IF;
+  IF iaction = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.ldmthic_accgroupmast WHERE upper(accgroupcode) = upper(icode) AND acprcode = ANY (firms)) THEN
+      oresult := 'Error: Account Group ' || icode || ' already exists for the firm.'; RETURN;
+    END IF;
+    INSERT INTO zensatro.ldmthic_accgroupmast (acprcode, accgroupcode, description, seperator, seperatorval)
+      SELECT f, upper(icode), idescription, ilevel, iupper FROM unnest(firms) f;
+    oresult := 'OK|Saved Successfully';
+  ELSIF iaction = 'U' THEN
+    UPDATE zensatro.ldmthic_accgroupmast SET description = idescription WHERE accgroupcode = upper(icode) AND acprcode = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN 'Error: No such account group for the selected firms.' ELSE 'OK|Updated Successfully' END;
+  ELSE
+    DELETE FROM zensatro.ldmthic_accgroupmast WHERE accgroupcode = upper(icode) AND acprcode = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN 'Error: No such account group for the selected firms.' ELSE 'OK|Deleted Successfully' END;
+  END IF;
+END $$;

@@ -4,17 +4,17 @@ Imports Xunit
 ' The client brokerage screens (group A2-brokerage-company, its brokerage half) as frmMenu opens them for the seeded
 ' user after the HO login, against the local database (db/start.sh, db/124_client_brokerage.sql). Needs an X display.
 Public Class ClientBrokerageTests
-    Private Shared Sub LogIn()
+    Private Shared Sub LogIn(user As String, password As String)
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, user, password) AndAlso login.AfterConnectValidate())
             Assert.True(ok)
         End Using
     End Sub
 
     ''' <summary>Logs in, clicks the menu item as the user does (frmMenu's own handler opens the screen) and gives the screen and the messages it showed.</summary>
-    Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String)) As Form
-        LogIn()
+    Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String), Optional user As String = "CCMADMIN", Optional password As String = "Ccm12345") As Form
+        LogIn(user, password)
         ClientsInDefaultFirm()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
@@ -134,6 +134,33 @@ Public Class ClientBrokerageTests
     End Sub
 
     ''' <summary>
+    ''' Brokerage reduction passing by a branch head (the seeded user CBBRHEAD, designation BR): the request selected is
+    ''' passed with the branch head's remark typed in its column, mailed on to the branch, and leaves the branch head's list.
+    ''' </summary>
+    <Fact>
+    Public Sub BranchHeadPassesARequest()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokerageRedemconf", shown, "CBBRHEAD", "Brhead24")
+        Try
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwMain")
+            Dim row = grid.LocateByValue("CTERMINALID", "UCC2406")
+            Assert.True(row >= 0)
+            grid.SetRowCellValue(row, "CBRREMARK", "REGULAR TRADER")
+            Dim passed = OtherMastersTests.Doing(Sub()
+                                                     grid.FocusedRowHandle = row
+                                                     grid.SelectRow(row)
+                                                     Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "CmdPass").PerformClick()
+                                                 End Sub)
+            Assert.Contains("Brokerare Passed Succefully", passed)
+            Dim request = OtherMastersTests.Rows("select cbruser, cbrremark from tblstockbrokcldetails where ncommonclientnumber = 2406").Rows(0)
+            Assert.Equal({"CBBRHEAD", "REGULAR TRADER"}, {request(0), request(1)})
+            Assert.True(grid.LocateByValue("CTERMINALID", "UCC2406") < 0)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Brokerage file generation lists the requests not yet in a file (the passed one as Passed); Generate writes the passed
     ''' requests' proposed codes into the file the user names and marks them generated.
     ''' </summary>
@@ -197,6 +224,88 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Modified brokerage client verification (transmission) saves: the client ticked is written to the file, sent by FTP and
+    ''' verified (transmitted) by SP_LDCLBROKERAGEVERIFY (SP_LDCLBROKERAGETRANSMIT); it then leaves the list.
+    ''' </summary>
+    <Theory>
+    <InlineData("mnuclverifyforbrokmodification", "OWN2404", "V")>
+    <InlineData("mnucltransmitbrokmodification", "OWN2405", "T")>
+    Public Sub ModifiedBrokerageClientIsVerifiedAndTransmitted(item As String, client As String, status As String)
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(item, shown)
+        Try
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBrokVerifyClient")
+                LoginTests.Answering(Sub()
+                                         Raise(Field(Of DevExpress.XtraEditors.DateEdit)(screen, "ddptodt"), "OnValidated", EventArgs.Empty)
+                                         Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                     End Sub)
+                grid.SetRowCellValue(grid.LocateByValue("CLDOWNCODE", client), "NVERIFY", 1D)
+                Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+                Assert.Contains("Clientbrokerageverify.csv", ftp.Received)
+                Assert.Contains(saved, Function(text) text.Contains("Successfully"))
+                Assert.Equal(status, OtherMastersTests.Rows("select cstatus from tblldbrokclmast where cldowncode = '" & client & "'").Rows(0)(0))
+                Assert.True(grid.RowCount = 0 OrElse grid.LocateByValue("CLDOWNCODE", client) < 0)
+            End Using
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>Brokerage slab verify saves: the code ticked goes by file and FTP to SP_BROKERAGEVERIFY, which verifies it.</summary>
+    <Fact>
+    Public Sub BrokerageSlabVerifyVerifiesACode()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokslabverify", shown)
+        Try
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim type = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lecytevo")
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwVerifyBrokerage")
+                LoginTests.Answering(Sub()
+                                         type.EditValue = "Normal Brokerage"
+                                         Raise(type, "OnValidated", EventArgs.Empty)
+                                         Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                     End Sub)
+                grid.SetRowCellValue(grid.LocateByValue("CBROKCODE", "NB2402"), "NVERIFY", 1D)
+                Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+                Assert.Contains("brokerageverify.csv", ftp.Received)
+                Assert.Contains(saved, Function(text) text.Contains("Successfully"))
+                Assert.Equal("V", OtherMastersTests.Rows("select cstatus from tblccmbrokmast where cbrokcode = 'NB2402'").Rows(0)(0))
+                Assert.True(grid.LocateByValue("CBROKCODE", "NB2402") < 0)
+            End Using
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Client fees modification saves: after Edit the CDSL fee code is changed; Save writes both depositories' fees to
+    ''' their files, sends them by FTP and sp_feesmodification keeps them, read back from the client's fee tables.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientFeesModificationSavesTheFees()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuClientFeesMidification", shown)
+        Try
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                LoginTests.Answering(Sub() CType(screen, WindowsApplication1.FrmClientFeesModification).DisplayRecords("2401"))
+                OtherMastersTests.Click(screen, "Edit")
+                Dim cdsl = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCDSLFeesDetails")
+                cdsl.SetRowCellValue(0, "Fees Code", "CDSLSTAFF")
+                Dim saved = OtherMastersTests.Click(screen, "Save")
+                Assert.Contains(saved, Function(text) text.Contains("Fees Saved Successfully"))
+                Assert.Equal(2, ftp.Received.Count)
+                Dim fees = OtherMastersTests.Rows("select cfeesmaincode, dfromdate from tblcdslclfess where ncommonclientnumber = 2401")
+                Assert.Equal("CDSLSTAFF", fees.Rows.Cast(Of DataRow)().Single()(0))
+                Assert.Equal(New Date(2026, 4, 1), CDate(fees.Rows(0)(1)))
+                Assert.Equal("NSDLGEN", OtherMastersTests.Rows("select cfeesmaincode from tblnsdlclfess where ncommonclientnumber = 2401").Rows.Cast(Of DataRow)().Single()(0))
+            End Using
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the modified brokerage client verification lists the waiting clients through the service's host.</summary>
     <Fact>
     Public Sub ClientVerificationListsThroughTheServiceOnABranchLogin()
@@ -253,4 +362,22 @@ Public Class ClientBrokerageTests
             Close(screen)
         End Try
     End Sub
+    ''' <summary>
+    ''' Brokerage variation (another program's screen) opens from its menu item with only its firm input open; its lists
+    ''' are TORVEDOR's getBrokerageVariation (the hidden string table) and its save another program's web service.
+    ''' </summary>
+    <Fact>
+    Public Sub BrokerageVariationOpensFromItsMenuItem()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokVariation", shown)
+        Try
+            Assert.Equal("frmBrokVariation", screen.GetType().Name)
+            Assert.True(screen.Visible, String.Join("|", shown))
+            Assert.Empty(shown)
+            Assert.False(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leExchange").Enabled)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
 End Class
