@@ -11,11 +11,11 @@ Friend Module ClientMasterTabsGlobals
     Friend pDBProvider As String() = {""}
 End Module
 
-''' <summary>The other program's query helper: this program's LD_DataTable under the signed-in login; a query that
-''' fails gives its error in pcError and no rows.</summary>
+''' <summary>The other program's query helper, under another name: the load's clsSQLHelper (ClientMasterForm.Members.vb),
+''' this program's LD_DataTable under the signed-in login.</summary>
 Friend NotInheritable Class clsCore
     Friend Shared Function GetDataTable(ByVal pcSql As String, ByVal pcConnType As String, ByVal pcConnString As String, ByVal pcProvider As String, ByRef pcError As String, ByVal pnType As Integer) As DataTable
-        Return If(LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), pcError), New DataTable)
+        Return clsSQLHelper.FillTable(pcSql, pcConnString, False, pcProvider, pcError, pnType)
     End Function
 End Class
 
