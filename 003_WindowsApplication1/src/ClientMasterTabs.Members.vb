@@ -84,3 +84,17 @@ Friend NotInheritable Class CommonModule
         CatchOperations(ex, frm)
     End Sub
 End Class
+
+''' <summary>The other program's common functions that the KRA tab's handlers (UsrKRADetails.15) call: the screen they
+''' belong to is the open client master, and its errors go to this program's error handler.</summary>
+Friend NotInheritable Class Common_Function
+    Friend Shared ReadOnly Property UserInfo As FrmClientMaster_New
+        Get
+            Return gfrmClientMaster
+        End Get
+    End Property
+
+    Friend Shared Sub CatchException(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+End Class

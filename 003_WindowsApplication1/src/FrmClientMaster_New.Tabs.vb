@@ -53,3 +53,12 @@ Partial Public Class FrmClientMaster_New
         Next
     End Sub
 End Class
+
+Partial Public Class FrmClientMaster_New
+    ''' <summary>The signed-in user the client master is open for, whom the KRA tab's handlers (UsrKRADetails.15) ask for.</summary>
+    Friend ReadOnly Property UserName As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+End Class

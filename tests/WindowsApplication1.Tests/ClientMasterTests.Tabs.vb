@@ -223,4 +223,35 @@ Partial Public Class ClientMasterTests
             companyName.SetValue(Nothing, company)
         End Try
     End Sub
+
+    ''' <summary>The KRA tab (UsrKRADetails.15) copies the third holder's mobile number to the L&amp;D tab of an L&amp;D
+    ''' account as the user leaves it, and frees the PAN exemption category only while no PAN copy is attached.</summary>
+    <Fact>
+    Public Sub KraTabCopiesTheMobileAndFollowsThePanCopy()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Dim validated = GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Try
+            ' The mobile number's family flag (its AccessibleDescription, which the waiting family look-ups set) is
+            ' blank here: the number is copied, then the flag's copy fails and shows its error.
+            Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType").EditValue = 1
+            Dim mobile = Field(screen, "loUsrKRADetails", "ctxtthkramobile")
+            mobile.Text = "9800000033"
+            Assert.Equal({"ZENSATRO -  Application Error"}, LoginTests.Answering(Sub() validated.Invoke(mobile, {EventArgs.Empty})))
+            Assert.Equal("9800000033", Field(screen, "loUsrLDDetails", "ctxtldthmobile").Text)
+            Dim panCopy = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapancopyattached")
+            Dim category = Field(screen, "loUsrKRADetails", "lefhkrapancategory")
+            panCopy.EditValue = "Yes"
+            Assert.Empty(LoginTests.Answering(Sub() validated.Invoke(panCopy, {EventArgs.Empty})))
+            Assert.False(category.Enabled)
+            panCopy.EditValue = "No"
+            Assert.Empty(LoginTests.Answering(Sub() validated.Invoke(panCopy, {EventArgs.Empty})))
+            Assert.True(category.Enabled)
+            Assert.Equal("Yes", Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapanexempted").EditValue)
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
 End Class
