@@ -11,11 +11,11 @@ Friend Module ClientMasterTabsGlobals
     Friend pDBProvider As String() = {""}
 End Module
 
-''' <summary>The other program's query helper: this program's LD_DataTable under the signed-in login; a query that
-''' fails gives its error in pcError and no rows.</summary>
+''' <summary>The other program's query helper, under another name: the load's clsSQLHelper (ClientMasterForm.Members.vb),
+''' this program's LD_DataTable under the signed-in login.</summary>
 Friend NotInheritable Class clsCore
     Friend Shared Function GetDataTable(ByVal pcSql As String, ByVal pcConnType As String, ByVal pcConnString As String, ByVal pcProvider As String, ByRef pcError As String, ByVal pnType As Integer) As DataTable
-        Return If(LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), pcError), New DataTable)
+        Return clsSQLHelper.FillTable(pcSql, pcConnString, False, pcProvider, pcError, pnType)
     End Function
 End Class
 
@@ -34,3 +34,67 @@ Friend Module ClientMasterFatcaScope
         Return clsCore.GetDataTable(pcSql, pcDb1, pcDb2, pcUser, pcError, pnScope)
     End Function
 End Module
+
+''' <summary>The other program's connection settings and helpers that the FATCA tab's corporate service and country
+''' of birth look-ups (UsrFATCADet.5) pass: its queries go unencrypted (On_Vpd_Sql 0) over this program's own
+''' connection (its user list is UsrFATCADet.3's dbUser), and its errors to this program's error handler.</summary>
+Friend Module ClientMasterFatcaVpd
+    Friend subFormMode As String = ""
+    Friend On_Vpd_Sql As Integer
+    Friend VpdSqlToken As String = ""
+    Friend DBPassword As String = ""
+    Friend DBSource As String() = {""}
+
+    ''' <summary>The query's rows through this program's LD_DataTable; a query that fails gives its error in pcError and no rows.</summary>
+    Friend Function DBQuery(ByVal pcSql As String, ByVal paUser As String(), ByVal pcPassword As String, ByVal pcSource As String, ByRef pcError As String, ByVal pnVpd As Integer) As DataTable
+        Return clsCore.GetDataTable(pcSql, paUser(0), pcPassword, pcSource, pcError, pnVpd)
+    End Function
+
+    Friend Sub CommonFormError(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+End Module
+
+''' <summary>The other program's session defaults that the special tab's checks (UsrSpecDet.4) read: the signed-in user.</summary>
+Friend NotInheritable Class SpGDefault
+    Friend Shared ReadOnly Property UserID As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+End Class
+
+''' <summary>The other program's connection settings that the NORBENO tab's code look-ups (UsrNORBENODet.vb) pass, and
+''' the search it names for the document proof list: its queries go over this program's own connection.</summary>
+Friend Module ClientMasterNorbenoGlobals
+    Friend gstrServerName As String = ""
+    Friend gstrServerPwd As String = ""
+    Friend gstrDatabaseName As String() = {""}
+    Friend gstrSQLQuery As String = ""
+
+    ''' <summary>The query's rows through this program's LD_DataTable; a query that fails gives its error in pcMessage and no rows.</summary>
+    Friend Function GetAnyTable(ByVal pcSql As String, ByVal pcServer As String, ByVal pcPassword As String, ByVal pcDatabase As String, ByRef pcMessage As String, ByVal poForm As Object) As DataTable
+        Return clsCore.GetDataTable(pcSql, pcServer, pcPassword, pcDatabase, pcMessage, 0)
+    End Function
+End Module
+
+''' <summary>The other program's common helpers that the NORBENO tab calls: its error log is this program's error handler.</summary>
+Friend NotInheritable Class CommonModule
+    Friend Shared Sub LogException(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+End Class
+
+''' <summary>The other program's common functions that the KRA tab's handlers (UsrKRADetails.15) call: the screen they
+''' belong to is the open client master, and its errors go to this program's error handler.</summary>
+Friend NotInheritable Class Common_Function
+    Friend Shared ReadOnly Property UserInfo As FrmClientMaster_New
+        Get
+            Return gfrmClientMaster
+        End Get
+    End Property
+
+    Friend Shared Sub CatchException(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+End Class

@@ -124,7 +124,8 @@ Partial Public Class ClientMasterTests
 
     ''' <summary>The FATCA tab's look-ups fill their lists as the tab comes up: status and entity (UsrFATCADet.9) from the
     ''' code lists (cfmaster), the status showing its code and keeping its description, the entity its description;
-    ''' exchange and FFI flag (UsrFATCADet.3) from their reporting lists.</summary>
+    ''' exchange and FFI flag (UsrFATCADet.3) from their reporting lists, country of birth and corporate service
+    ''' (UsrFATCADet.5) from the country and short code lists.</summary>
     <Fact>
     Public Sub FatcaTabLooksUpStatusAndEntity()
         LogIn()
@@ -149,6 +150,106 @@ Partial Public Class ClientMasterTests
             exchange.EditValue = "BSE"
             Assert.Equal("BSE-Bombay Stock Exchange", exchange.Text)
             Assert.Equal(2, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrFATCADet", "leFatcaFFIFlag").Properties.DataSource, DataView).Count)
+            ' Country of birth and corporate service (UsrFATCADet.5) list what is not withdrawn and keep the code.
+            Dim country = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrFATCADet", "leFatcaCountryofBirth")
+            Assert.Equal(2, CType(country.Properties.DataSource, DataView).Count)
+            country.EditValue = "IN"
+            Assert.Equal("India", country.Text)
+            Assert.Equal(2, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrFATCADet", "leFatcaCorporateService").Properties.DataSource, DataView).Count)
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>The special tab (UsrSpecDet, shown for the SYDALIA entity) frees the power of attorney holder's fields
+    ''' while its flag is ticked and the suitability rating while the suitability check is (UsrSpecDet.4).</summary>
+    <Fact>
+    Public Sub SpecialTabFlagsFreeTheirFields()
+        Dim legal = CType(Setting("gstrlegal").GetValue(Nothing), String())
+        legal(16) = "SYDALIA"
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Dim poaName = Field(screen, "loUsrSpecDetails", "ctxtutipoaname")
+            Dim rating = Field(screen, "loUsrSpecDetails", "spnedutisutabilityrating")
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrSpecDetails", "chkutipoaflag").Checked = True)
+            Assert.True(poaName.Enabled)
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrSpecDetails", "chkutipoaflag").Checked = False)
+            Assert.False(poaName.Enabled)
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrSpecDetails", "chkutisuitabilitycheck").Checked = True)
+            Assert.True(rating.Enabled)
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrSpecDetails", "chkutisuitabilitycheck").Checked = False)
+            Assert.False(rating.Enabled)
+        Finally
+            Close(screen, menu)
+            legal(16) = ""
+        End Try
+    End Sub
+
+    ''' <summary>The NORBENO tab (shown for the NORBENO entity) names the agent, dealer, branch and franchisee of the code
+    ''' the user gives as the user leaves its box (UsrNORBENODet.vb); an agent code that is a dealer's names no one.</summary>
+    <Fact>
+    Public Sub NorbenoTabNamesTheCodesGiven()
+        Dim legal = CType(Setting("gstrlegal").GetValue(Nothing), String())
+        legal(16) = "NORBENO"
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Dim validating = GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim leave = Function(code As String, value As String, name As String) As String
+                        Dim box = Field(Of DevExpress.XtraEditors.GridLookUpEdit)(screen, "loUsrNORBENODetails", code)
+                        box.EditValue = value
+                        Assert.Empty(LoginTests.Answering(Sub() validating.Invoke(box, {New System.ComponentModel.CancelEventArgs()})))
+                        Return Field(screen, "loUsrNORBENODetails", name).Text
+                    End Function
+        ' The tab looks codes up once the company's details are read (SetCompanydetails, as the exports do).
+        Dim companyName = Program.GetType("WindowsApplication1.generalmodule").GetField("gcCompanyName")
+        Dim company = companyName.GetValue(Nothing)
+        companyName.SetValue(Nothing, "CCM")
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Assert.Equal("", leave("geAgentCode", "D22", "ctxtidbiagentname"))
+            Assert.Equal("ASHA AGENCIES", leave("geAgentCode", "A22", "ctxtidbiagentname"))
+            Assert.Equal("DEV DEALERS", leave("geDealerCode", "D22", "ctxtDealerName"))
+            Assert.Equal("PUNE CAMP", leave("geAccessBranch", "B22", "ctxtAccessBranch"))
+            Assert.Equal("FRANCHISE ONE", leave("geFranchiseeCode", "F22", "ctxtFranchiseeName"))
+        Finally
+            Close(screen, menu)
+            legal(16) = ""
+            companyName.SetValue(Nothing, company)
+        End Try
+    End Sub
+
+    ''' <summary>The KRA tab (UsrKRADetails.15) copies the third holder's mobile number to the L&amp;D tab of an L&amp;D
+    ''' account as the user leaves it, and frees the PAN exemption category only while no PAN copy is attached.</summary>
+    <Fact>
+    Public Sub KraTabCopiesTheMobileAndFollowsThePanCopy()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Dim validated = GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Try
+            ' The mobile number's family flag (its AccessibleDescription, which the waiting family look-ups set) is
+            ' blank here: the number is copied, then the flag's copy fails and shows its error.
+            Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType").EditValue = 1
+            Dim mobile = Field(screen, "loUsrKRADetails", "ctxtthkramobile")
+            mobile.Text = "9800000033"
+            Assert.Equal({"ZENSATRO -  Application Error"}, LoginTests.Answering(Sub() validated.Invoke(mobile, {EventArgs.Empty})))
+            Assert.Equal("9800000033", Field(screen, "loUsrLDDetails", "ctxtldthmobile").Text)
+            Dim panCopy = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapancopyattached")
+            Dim category = Field(screen, "loUsrKRADetails", "lefhkrapancategory")
+            panCopy.EditValue = "Yes"
+            Assert.Empty(LoginTests.Answering(Sub() validated.Invoke(panCopy, {EventArgs.Empty})))
+            Assert.False(category.Enabled)
+            panCopy.EditValue = "No"
+            Assert.Empty(LoginTests.Answering(Sub() validated.Invoke(panCopy, {EventArgs.Empty})))
+            Assert.True(category.Enabled)
+            Assert.Equal("Yes", Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapanexempted").EditValue)
         Finally
             Close(screen, menu)
         End Try
