@@ -344,3 +344,49 @@ BEGIN
   IF n = 0 THEN oresult := '98Error: the plan has no scrip'; RETURN; END IF;
   oresult := '99SIP Ref No ' || insiprefno || CASE WHEN upper(iuact) = 'I' THEN ' Saved' ELSE ' Updated' END || ' Successfully';
 END $$;
+
+-- Remisier details (frmRemisierDetails): a remisier or authorised person with its branch head, parent branch, their
+-- addresses and contacts, holidays, references, state, bank and branch settings; the save adds (I) or changes (U) it,
+-- the delete (D) drops it.
+CREATE TABLE zensatro.tblremisierbranchdet (
+  cremisiercode varchar(20) PRIMARY KEY, coption varchar(30), cfirmnumber varchar(10), cbranchhead varchar(100),
+  cparentbranch varchar(20), cremisiername varchar(100), cremisieraddline1 varchar(100), cremisieraddline2 varchar(100),
+  cremisieraddline3 varchar(100), cremisierpincode varchar(10), cremisierphone1 varchar(20), cremisierphone2 varchar(20),
+  cremisiermobileno varchar(20), cremisierfaxno varchar(20), cremisieremailid varchar(100), cparentaddline1 varchar(100),
+  cparentaddline2 varchar(100), cparentaddline3 varchar(100), cparentpincode varchar(10), cparentphone1 varchar(20),
+  cparentphone2 varchar(20), cparentmobileno varchar(20), cparentfaxno varchar(20), cparentemailid varchar(100),
+  choliday1 varchar(30), choliday2 varchar(30), dstartdate date, cremisierref1 varchar(30), cremisierref2 varchar(30),
+  cbranchref3 varchar(30), cbranchstampduty varchar(30), cstatename varchar(60), nremisiernumber numeric,
+  cbankname varchar(100), cbankacno varchar(30), cbankmicrcode varchar(15), cifscrtgscd varchar(20),
+  cbranchbackoffice varchar(30), cbranchzone varchar(30), cbranchregion varchar(30));
+
+CREATE PROCEDURE zensatro.sp_remisierbranchdetails(OUT oresult varchar, icuact varchar, icoption varchar,
+    icfirmnumber varchar, icremisiercode varchar, icbranchhead varchar, icparentbranch varchar, icremisiername varchar,
+    icremisieraddline1 varchar, icremisieraddline2 varchar, icremisieraddline3 varchar, icremisierpincode varchar,
+    icremisierphone1 varchar, icremisierphone2 varchar, icremisiermobileno varchar, icremisierfaxno varchar,
+    icremisieremailid varchar, icparentaddline1 varchar, icparentaddline2 varchar, icparentaddline3 varchar,
+    icparentpincode varchar, icparentphone1 varchar, icparentphone2 varchar, icparentmobileno varchar,
+    icparentfaxno varchar, icparentemailid varchar, icholiday1 varchar, icholiday2 varchar, idstartdate varchar,
+    icremisierref1 varchar, icremisierref2 varchar, icbranchref3 varchar, icbranchstampduty varchar,
+    icstatename varchar, inremisiernumber varchar, icbankname varchar, icbankacno varchar, icbankmicrcode varchar,
+    icifscrtgscd varchar, icbranchbackoffice varchar, icbranchzone varchar, icbranchregion varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  lccode varchar := trim(coalesce(icremisiercode, ''));
+  lfound boolean;
+BEGIN
+  IF lccode = '' THEN oresult := '98Remisier Code Should Not Be Blank.'; RETURN; END IF;
+  lfound := EXISTS (SELECT 1 FROM zensatro.tblremisierbranchdet WHERE cremisiercode = lccode);
+  IF upper(icuact) = 'I' AND lfound THEN oresult := '98Remisier Code ' || lccode || ' already exists'; RETURN; END IF;
+  IF upper(icuact) IN ('U', 'D') AND NOT lfound THEN oresult := '98Remisier Code ' || lccode || ' does not exist'; RETURN; END IF;
+  DELETE FROM zensatro.tblremisierbranchdet WHERE cremisiercode = lccode;
+  IF upper(icuact) = 'D' THEN oresult := '99Record Deleted Successfully'; RETURN; END IF;
+  INSERT INTO zensatro.tblremisierbranchdet VALUES (lccode, icoption, icfirmnumber, icbranchhead, icparentbranch,
+    icremisiername, icremisieraddline1, icremisieraddline2, icremisieraddline3, icremisierpincode, icremisierphone1,
+    icremisierphone2, icremisiermobileno, icremisierfaxno, icremisieremailid, icparentaddline1, icparentaddline2,
+    icparentaddline3, icparentpincode, icparentphone1, icparentphone2, icparentmobileno, icparentfaxno, icparentemailid,
+    icholiday1, icholiday2, to_date(nullif(left(trim(idstartdate), 10), ''), 'DD/MM/YYYY'), icremisierref1,
+    icremisierref2, icbranchref3, icbranchstampduty, icstatename, nullif(trim(inremisiernumber), '')::numeric,
+    icbankname, icbankacno, icbankmicrcode, icifscrtgscd, icbranchbackoffice, icbranchzone, icbranchregion);
+  oresult := CASE WHEN upper(icuact) = 'I' THEN '99Record Saved Successfully' ELSE '99Record Updated Successfully' END;
+END $$;

@@ -1,4 +1,5 @@
 Partial Class frmRemisierDetails
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private components As System.ComponentModel.IContainer
 End Class

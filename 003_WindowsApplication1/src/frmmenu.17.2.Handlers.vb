@@ -179,17 +179,6 @@ Partial Public Class frmMenu
         mnuImpUTIuidFile.Enabled = False
     End Sub
 
-    Private Sub mnuRemisierDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRemisierDetails.ItemClick
-        Dim pnAction As String = "REMISSIERBRANCH"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        frmRemisierDetails.MdiParent = Me
-        frmRemisierDetails.Show()
-        mnuRemisierDetails.Enabled = False
-    End Sub
-
     Private Sub mnuNomineeDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNomineeDetails.ItemClick
         Dim pnAction As String = "NOMINEEDETAILUPDATION"
         Dim pnReason As String = ""

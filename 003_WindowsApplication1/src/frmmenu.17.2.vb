@@ -105,6 +105,17 @@ Partial Public Class frmMenu
         mnuDailyEmailDetails.Enabled = False
     End Sub
 
+    Private Sub mnuRemisierDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRemisierDetails.ItemClick
+        Dim pnAction As String = "REMISSIERBRANCH"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+        frmRemisierDetails.MdiParent = Me
+        frmRemisierDetails.Show()
+        mnuRemisierDetails.Enabled = False
+    End Sub
+
     Private Sub mnuSIPclientDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSIPclientDetails.ItemClick
         frmSIPclientDetails.MdiParent = Me
         frmSIPclientDetails.Show()

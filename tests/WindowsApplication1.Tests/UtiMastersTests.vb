@@ -107,8 +107,8 @@ Public Class UtiMastersTests
     ''' </summary>
     <Fact>
     Public Sub SipDetailsSavesAPlanAndShowsItAgain()
-        Dim execute = LdClient(92702, "SIP27")
-        execute("insert into tblnachregentry (ncommonclientnumber, cucccode, cstatus) values (92702, 'SIP27', 'Verify')")
+        LdClient(92702, "SIP27")
+        Execute("insert into tblnachregentry (ncommonclientnumber, cucccode, cstatus) values (92702, 'SIP27', 'Verify')")
         Using New AdminUtilitiesTests.FtpReceiver()
             Dim opened = Masters.Opened("mnuSIPclientDetails", "frmSIPclientDetails")
             Dim screen = opened.Screen
@@ -144,8 +144,8 @@ Public Class UtiMastersTests
                 Assert.Equal(2, view.RowCount)
             Finally
                 Masters.Leave(opened)
-                execute("delete from tblsipclientdet where cucccode = 'SIP27'")
-                execute("delete from tblnachregentry where ncommonclientnumber = 92702")
+                Execute("delete from tblsipclientdet where cucccode = 'SIP27'")
+                Execute("delete from tblnachregentry where ncommonclientnumber = 92702")
                 LdClient(92702, Nothing)
             End Try
         End Using
@@ -158,7 +158,7 @@ Public Class UtiMastersTests
     ''' </summary>
     <Fact>
     Public Sub NachRegistrationRegistersAClientAndChangesItsMandate()
-        Dim execute = LdClient(92701, "NACH27")
+        LdClient(92701, "NACH27")
         Dim opened = Masters.Opened("MnuNACHRegEntry", "frmNachRegistrationEntry")
         Dim screen = opened.Screen
         Try
@@ -184,7 +184,7 @@ Public Class UtiMastersTests
             Assert.Equal("6000", CStr(Masters.Rows("select namount from tblnachregentry where ncommonclientnumber = 92701").Rows(0)(0)))
         Finally
             Masters.Leave(opened)
-            execute("delete from tblnachregentry where ncommonclientnumber = 92701")
+            Execute("delete from tblnachregentry where ncommonclientnumber = 92701")
             LdClient(92701, Nothing)
         End Try
     End Sub
@@ -195,29 +195,72 @@ Public Class UtiMastersTests
         Masters.Doing(Sub() handler.Invoke(screen, {Masters.Member(screen, field), New System.ComponentModel.CancelEventArgs()}))
     End Sub
 
+    ''' <summary>Runs the statement through the program's LD_Execute (on the connection of the last login).</summary>
+    Private Shared Sub Execute(sql As String)
+        GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(Nothing, {sql})
+    End Sub
+
     ''' <summary>
-    ''' An L&amp;D client of that number whose terminal id (the UCC code) is given, with its contact, cheque name and DP bank
-    ''' (written through the program's LD_Execute); with no terminal id its rows go. Gives the program's LD_Execute.
+    ''' An L&amp;D client of that number whose terminal id (the UCC code) is given, with its contact, cheque name and DP
+    ''' bank; with no terminal id its rows go.
     ''' </summary>
-    Private Shared Function LdClient(number As Integer, terminal As String) As Action(Of String)
-        Dim method = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
-        Dim execute As Action(Of String) = Sub(sql) method.Invoke(Nothing, {sql})
+    Private Shared Sub LdClient(number As Integer, terminal As String)
         If terminal Is Nothing Then
             For Each table In {"tblclmast", "tblcldetails", "tblldcldetails", "tblldclchqprdet", "tblldcldpbank", "tblldclbankdetails"}
-                execute($"delete from {table} where ncommonclientnumber = {number}")
+                Execute($"delete from {table} where ncommonclientnumber = {number}")
             Next
-            Return execute
+            Return
         End If
         Dim menu = Masters.LoggedInMenu()
         LoginTests.Answering(Sub() menu.Dispose())
-        execute($"insert into tblclmast (ncommonclientnumber, cclientcode, cclientname, cclientstatus) values ({number}, '{terminal}', 'Kiran Shah', 'T')")
-        execute($"insert into tblcldetails (ncommonclientnumber, cmobilenumber, cemailaddress) values ({number}, '9820012345', 'kiran@example.com')")
-        execute($"insert into tblldcldetails (ncommonclientnumber, cfirmnumber, cterminalid, cowncode, crocode) values ({number}, 'F27', '{terminal}', '{terminal}', 'RO27')")
-        execute($"insert into tblldclchqprdet (ncommonclientnumber, cfirmnumber, cchequeprintname) values ({number}, 'F27', 'KIRAN SHAH')")
-        execute($"insert into tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cbankcode, cbankname, cbankaccountnumber, nbankaccounttype, cbankmicrcode) values ({number}, 'F27', 'BR27', 'SBI', 'State Bank', '300{number}', 1, '400002027')")
-        execute($"insert into tblldclbankdetails (ncommonclientnumber, cfirmnumber, cbankcode, cbankname, cbankaccountnumber, cbankmicrcode, cifsccode, crtgsname) values ({number}, 'F27', 'SBI', 'State Bank', '300{number}', '400002027', 'SBIN0000027', 'STATE BANK')")
-        Return execute
-    End Function
+        Execute($"insert into tblclmast (ncommonclientnumber, cclientcode, cclientname, cclientstatus) values ({number}, '{terminal}', 'Kiran Shah', 'T')")
+        Execute($"insert into tblcldetails (ncommonclientnumber, cmobilenumber, cemailaddress) values ({number}, '9820012345', 'kiran@example.com')")
+        Execute($"insert into tblldcldetails (ncommonclientnumber, cfirmnumber, cterminalid, cowncode, crocode) values ({number}, 'F27', '{terminal}', '{terminal}', 'RO27')")
+        Execute($"insert into tblldclchqprdet (ncommonclientnumber, cfirmnumber, cchequeprintname) values ({number}, 'F27', 'KIRAN SHAH')")
+        Execute($"insert into tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cbankcode, cbankname, cbankaccountnumber, nbankaccounttype, cbankmicrcode) values ({number}, 'F27', 'BR27', 'SBI', 'State Bank', '300{number}', 1, '400002027')")
+        Execute($"insert into tblldclbankdetails (ncommonclientnumber, cfirmnumber, cbankcode, cbankname, cbankaccountnumber, cbankmicrcode, cifsccode, crtgsname) values ({number}, 'F27', 'SBI', 'State Bank', '300{number}', '400002027', 'SBIN0000027', 'STATE BANK')")
+    End Sub
+
+    ''' <summary>
+    ''' Remisier details through its toolbar: Add, the remisier's option, firm, code, branch head, name, contacts and
+    ''' start date, Save through sp_RemisierBranchdetails; Browse finds it again, Edit renames it, Delete drops it, Exit
+    ''' gives the menu item back.
+    ''' </summary>
+    <Fact>
+    Public Sub RemisierDetailsAddsFindsModifiesAndDeletesThroughItsToolbar()
+        Dim opened = Masters.Opened("mnuRemisierDetails", "frmRemisierDetails")
+        Dim screen = opened.Screen
+        Try
+            Assert.False(opened.Button.Enabled)
+            Masters.Click(screen, "Add")
+            CType(Masters.Member(screen, "cmbOption"), DevExpress.XtraEditors.BaseEdit).EditValue = "Remisier"
+            For Each field In {("leFirm", "F27"), ("ctxtRemisierCode", "RM27"), ("ctxtBranchhead", "Anil Mehta"), ("ctxtRemisierName", "Mehta Shares"),
+                               ("ctxtRemisierMobileNo", "9820027027"), ("ctxtRemisierEmailId", "mehta@example.com"), ("ctxtRemisiernumber", "27")}
+                Masters.Type(screen, field.Item1, field.Item2)
+            Next
+            CType(Masters.Member(screen, "dtStartdate"), DevExpress.XtraEditors.DateEdit).DateTime = New Date(2026, 4, 1)
+            Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Masters.Click(screen, "Save"))
+            Dim row = Masters.Rows("select coption, cremisiername, cremisiermobileno, dstartdate, nremisiernumber from tblremisierbranchdet where cremisiercode = 'RM27'").Rows(0)
+            Assert.Equal({"Remisier", "Mehta Shares", "9820027027", "01/04/2026", "27"}, row.ItemArray.Select(Function(v) CStr(v)))
+
+            Masters.Type(screen, "ctxtRemisierName", "")
+            Masters.Click(screen, "Browse", pick:="RM27")
+            Assert.Equal("Mehta Shares", CStr(Masters.Member(screen, "ctxtRemisierName").Text))
+            Masters.Click(screen, "Edit")
+            Masters.Type(screen, "ctxtRemisierName", "Mehta Stock Brokers")
+            Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, Masters.Click(screen, "Save"))
+            Assert.Equal("Mehta Stock Brokers", CStr(Masters.Rows("select cremisiername from tblremisierbranchdet where cremisiercode = 'RM27'").Rows(0)(0)))
+
+            Assert.Equal({"Do You Want To Delete", "Record Deleted Successfully"}, Masters.Click(screen, "Delete"))
+            Assert.Equal(0, Masters.Rows("select 1 from tblremisierbranchdet where cremisiercode = 'RM27'").Rows.Count)
+            Masters.Click(screen, "Exit")
+            Assert.True(screen.IsDisposed)
+            Assert.True(opened.Button.Enabled)
+        Finally
+            Masters.Leave(opened)
+            Execute("delete from tblremisierbranchdet where cremisiercode = 'RM27'")
+        End Try
+    End Sub
 
     ''' <summary>
     ''' The RM master through its toolbar: Add gives the next employee code, the RM is saved, found again with
