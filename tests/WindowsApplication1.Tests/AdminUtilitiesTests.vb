@@ -323,12 +323,12 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
-    ''' <summary>The e-mail domain screen adds, refuses again and deletes a domain, after an HO login and after a Branch
+    ''' <summary>The e-mail domain screen adds, finds by Browse, exports, refuses again and deletes a domain, after an HO login and after a Branch
     ''' login, whose data calls go through the service's host.</summary>
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
-    Public Sub DomainNameIsAddedFoundAgainAndDeleted(branch As Boolean)
+    Public Sub DomainNameIsAddedFoundAgainExportedAndDeleted(branch As Boolean)
         Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
         Dim menu As WindowsApplication1.frmMenu = Nothing
         Try
@@ -338,6 +338,12 @@ Public Class AdminUtilitiesTests
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
             box.Text = "h21.example.com"
             Assert.Contains("Records Inserted Successfully", AnsweringYes(Sub() Toolbar(domain, "Save")))
+            ' Browse shows another domain, then finds the new one again; Excel lists it.
+            For Each name In {"mail.example.org", "h21.example.com"}
+                OtherMastersTests.Doing(Sub() Toolbar(domain, "Browse"), pick:=name)
+                Assert.Equal(name, box.Text)
+            Next
+            Assert.Contains("h21.example.com", OtherMastersTests.Doing(Sub() Toolbar(domain, "Excel")))
             ' The same name again is refused.
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
             box.Text = "h21.example.com"
@@ -356,14 +362,58 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
+    ''' <summary>Create User adds a user, finds it again by Browse, changes its e-mail (Edit, Save), lists it in Excel and
+    ''' deletes it.</summary>
     <Fact>
-    Public Sub UserWithoutANameIsRefusedWithTheScreensMessage()
+    Public Sub UserIsAddedFoundModifiedExportedAndDeleted()
+        Using ftp As New FtpReceiver()
+            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+            Try
+                Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
+                Dim email = CType(Member(user, "ctxtuseremail"), Control)
+                LoginTests.Answering(Sub() Toolbar(user, "Add"))
+                CType(Member(user, "ctxtUserName"), Control).Text = "H21EDIT"
+                CType(Member(user, "ctxtPassword"), Control).Text = "Pass1234"
+                CType(Member(user, "ctxtReEnterPassword"), Control).Text = "Pass1234"
+                email.Text = "h21edit@ccm.example.com"
+                Assert.Contains("User H21EDIT Saved Successfully", AnsweringYes(Sub() Toolbar(user, "Save")))
+                ' Opened anew, the screen finds the user by Browse.
+                user.Dispose()
+                CType(Member(menu, "mnUser"), DevExpress.XtraBars.BarItem).Enabled = True
+                user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
+                email = CType(Member(user, "ctxtuseremail"), Control)
+                Assert.NotEqual("h21edit@ccm.example.com", email.Text)
+                OtherMastersTests.Doing(Sub() Toolbar(user, "Browse"), pick:="H21EDIT")
+                Assert.Equal("h21edit@ccm.example.com", email.Text)
+                LoginTests.Answering(Sub() Toolbar(user, "Edit"))
+                email.Text = "h21edit@ccm.example.org"
+                Assert.Contains("User H21EDIT Saved Successfully", AnsweringYes(Sub() Toolbar(user, "Save")))
+                Assert.Equal("h21edit@ccm.example.org", email.Text)
+                Assert.Contains("h21edit@ccm.example.org", OtherMastersTests.Doing(Sub() Toolbar(user, "Excel")))
+                Assert.Equal({"Do You Want To Delete User H21EDIT", "User H21EDIT Deleted Successfully"}, AnsweringYes(Sub() Toolbar(user, "Delete")))
+                Assert.DoesNotContain("H21EDIT", CType(Member(user, "moDataTable"), DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+            Finally
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+                menu.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UserWithoutANameOrWithUnmatchedPasswordsIsRefusedWithTheScreensMessage()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
             LoginTests.Answering(Sub() Toolbar(user, "Add"))
             CType(Member(user, "ctxtUserName"), Control).Text = ""
             Assert.Equal({"User Name cannot be Empty "}, AnsweringYes(Sub() Toolbar(user, "Save")))
+            ' A new user's password typed twice differently is refused too.
+            CType(Member(user, "ctxtUserName"), Control).Text = "H21PASS"
+            CType(Member(user, "ctxtPassword"), Control).Text = "Pass1234"
+            CType(Member(user, "ctxtReEnterPassword"), Control).Text = "Pass4321"
+            Assert.Equal({"Password & Re-Enter Password does not Match "}, AnsweringYes(Sub() Toolbar(user, "Save")))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
@@ -372,7 +422,7 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
     <Fact>
-    Public Sub RoleGivenInUserwiseRolesIsReadBackAsGranted()
+    Public Sub RoleGivenInUserwiseRolesIsFoundAgainByBrowseAsGranted()
         Using ftp As New FtpReceiver()
             Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
             Try
@@ -385,8 +435,11 @@ Public Class AdminUtilitiesTests
                 CType(Member(role, "mouserrole"), DataTable).Select("coperator = 'CCMADMIN'").Single()("NSELECTED") = 1
                 Assert.Contains("Roles Saved Successfully", AnsweringYes(Sub() Toolbar(role, "Save")))
                 Assert.Contains("UserRole.csv", ftp.Received)
-                pick.EditValue = Nothing
-                pick.EditValue = "SENDSMS"
+                ' Another role shown, Browse finds this one again, granted.
+                Dim description = pick.Text
+                pick.EditValue = "FTPTRANSFER"
+                OtherMastersTests.Doing(Sub() Toolbar(role, "Browse"), pick:=description)
+                Assert.Equal(description, pick.Text)
                 Assert.Equal(1, granted())
             Finally
                 For Each f In menu.MdiChildren
@@ -419,8 +472,10 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
+    ''' <summary>Set Menu Level asks for the operator, then sends its rights file; the rights rows its tree is built of come
+    ''' from no request in any file (README), so the file holds none.</summary>
     <Fact>
-    Public Sub SetMenuLevelAsksForTheOperatorThenSavesTheOperatorsRights()
+    Public Sub SetMenuLevelAsksForTheOperatorThenSendsItsRightsFile()
         Using ftp As New FtpReceiver()
             Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
             Try
@@ -457,7 +512,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub DailyEmailDetailsOpensAndSaysWhenNoStaffIsRegistered()
+    Public Sub DailyEmailDetailsSaysWhenNoStaffIsRegisteredAndNoEmailIsSetUp()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim shown As New List(Of String)
@@ -465,6 +520,9 @@ Public Class AdminUtilitiesTests
             shown = AnsweringYes(Sub() screen = Open(Of WindowsApplication1.FrmEmailSending)(menu, "mnuDailyEmailDetails"))
             Assert.True(screen.Visible, String.Join(" | ", shown))
             Assert.Contains(shown, Function(s) s.StartsWith("No Staff Registered in "))
+            ' Email asks for the e-mail settings of the report chosen (a request of the hidden string table): none.
+            Dim mailed = AnsweringYes(Sub() CType(Member(screen, "btnEmail"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+            Assert.StartsWith("Email Configuration Setup Pending in ", mailed.Single())
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
@@ -495,6 +553,46 @@ Public Class AdminUtilitiesTests
             LoginTests.Answering(Sub() verify.PerformClick())
             Assert.False(verify.Enabled)
         Finally
+            menu.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Application Errors lists the errors not yet e-mailed and e-mails them (the Outlook stand-in puts the
+    ''' mail into the program's Outbox) to the recipient an earlier send stored, then marks them e-mailed.</summary>
+    <Fact>
+    Public Sub ErrorLogListsTheErrorsNotYetMailedAndMailsThem()
+        Dim execute = Sub(sql As String) GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {sql})
+        Dim outbox = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Outbox")
+        If Directory.Exists(outbox) Then Directory.Delete(outbox, True)
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            execute("DELETE FROM tblerrors")
+            execute("INSERT INTO tblerrors (cemailid, cemailtext) VALUES ('support@ccm.example.com', 'Errors of today')")
+            execute("INSERT INTO tblccmerrors (dtrandate, coption, cerrormessage, cloginuser, cisemailed) VALUES (now(), 'H21 error log', 'H21 failure', 'CCMADMIN', 'N')")
+            Dim screen = Open(Of WindowsApplication1.frmErrorLog)(menu, "mnuErrorLog")
+            Dim listed = Function() CType(CType(Member(screen, "grConErrorLog"), DevExpress.XtraGrid.GridControl).DataSource, DataView)
+            Assert.Contains("H21 failure", listed().Table.Rows.Cast(Of DataRow).Select(Function(r) r("Description").ToString()))
+            Assert.Equal("support@ccm.example.com", CType(Member(screen, "ctxtRecepient"), Control).Text)
+            ' The send runs on a thread that hands it to the window: the test waits for its answer, at most a minute.
+            Dim shown = AnsweringYes(Sub()
+                                         CType(Member(screen, "cmdemail"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                                         Dim until = Now.AddMinutes(1)
+                                         Do While screen.mThreadEmail IsNot Nothing AndAlso Now < until
+                                             Application.DoEvents()
+                                             Threading.Thread.Sleep(50)
+                                         Loop
+                                     End Sub)
+            Assert.Equal({"Confirm To Send Email", "Emails Sent Successfully "}, shown)
+            Dim mail = File.ReadAllText(Directory.GetFiles(outbox, "*.eml").Single())
+            Assert.Contains("support@ccm.example.com", mail)
+            Assert.Contains("ZENSATRO - Error Report", mail)
+            ' Sent errors are listed no more.
+            LoginTests.Answering(Sub() CType(Member(screen, "CmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+            Assert.True(listed() Is Nothing OrElse Not listed().Table.Rows.Cast(Of DataRow).Any(Function(r) r("Description").ToString() = "H21 failure"))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
             menu.Dispose()
         End Try
     End Sub
@@ -532,7 +630,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub ReleaseNotesListTheNotesOfTheVersionsAsked()
+    Public Sub ReleaseNotesListAndExportTheNotesOfTheVersionsAsked()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim notes = Open(Of WindowsApplication1.frmreleasenote)(menu, "mnuhelpupdates")
@@ -541,6 +639,7 @@ Public Class AdminUtilitiesTests
             LoginTests.Answering(Sub() Toolbar(notes, "Refresh"))
             Dim rows = CType(CType(Member(notes, "grConUpdates"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
             Assert.Equal({"Edit Watermark", "Create User"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Option"))))
+            Assert.Contains("Edit Watermark", OtherMastersTests.Doing(Sub() Toolbar(notes, "Excel")))
             CType(Member(notes, "ctxtversionnoTo"), Control).Text = ""
             LoginTests.Answering(Sub() Toolbar(notes, "Refresh"))
             rows = CType(CType(Member(notes, "grConUpdates"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
@@ -553,11 +652,14 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub PledgeePreferenceIsAddedListedRefusedAgainAndDeleted()
+    ''' <summary>The CDSL and the NSDL item (their DPs' company rows over their links) add, list, export, refuse again, modify, find and delete.</summary>
+    <Theory>
+    <InlineData("mnucdslpledgeemaster")>
+    <InlineData("mnunsdlpledgeemaster")>
+    Public Sub PledgeePreferenceIsAddedListedExportedRefusedAgainModifiedFoundAndDeleted(item As String)
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
-            Dim screen = Open(Of WindowsApplication1.frmPledgePreference)(menu, "mnucdslpledgeemaster")
+            Dim screen = Open(Of WindowsApplication1.frmPledgePreference)(menu, item)
             Dim fill = Sub()
                            LoginTests.Answering(Sub() Toolbar(screen, "Add"))
                            Dim firm = CType(Member(screen, "ccboFirmnumber"), DevExpress.XtraEditors.CheckedComboBoxEdit)
@@ -571,11 +673,20 @@ Public Class AdminUtilitiesTests
             Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
             Dim listed = CType(CType(Member(screen, "grconPledgeDetails"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
             Assert.Equal("H21 PLEDGEE", listed.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BO ID")) = "1234567800000001")("BO Name"))
+            Assert.Contains("H21 PLEDGEE", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
             fill()
             Assert.Contains("BO ID 1234567800000001 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
             ' Save again, its question closed unanswered (Cancel), gives up the add and shows the saved account.
             LoginTests.Answering(Sub() Toolbar(screen, "Save"))
-            CType(Member(screen, "ctxtBOID"), Control).Text = "1234567800000001"
+            ' Edit changes its preference; Browse finds it with the new one.
+            Dim preference = CType(Member(screen, "ntxtPreference"), Control)
+            LoginTests.Answering(Sub() Toolbar(screen, "Edit"))
+            preference.Text = "2"
+            Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            preference.Text = ""
+            listed = CType(CType(Member(screen, "grconPledgeDetails"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:=CStr(listed.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BO ID")) = "1234567800000001")("DP ID")))
+            Assert.Equal({"1234567800000001", "2"}, {CType(Member(screen, "ctxtBOID"), Control).Text, preference.Text})
             Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Toolbar(screen, "Delete")))
         Finally
             For Each f In menu.MdiChildren
@@ -586,7 +697,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub SmsProviderIsAddedListedChangedAndDeleted()
+    Public Sub SmsProviderIsAddedListedFoundChangedAndDeleted()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim screen = Open(Of WindowsApplication1.frmSMSSetting)(menu, "mnuSMSSetting")
@@ -599,6 +710,11 @@ Public Class AdminUtilitiesTests
                 Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
             Next
             Assert.Equal({"http://127.0.0.1/sms1", "http://127.0.0.1/sms2"}, listed().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ProviderLink"))).ToArray())
+            ' Browse shows the first, then the second again.
+            For Each row In listed().Rows.Cast(Of DataRow).ToList()
+                OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:=CStr(row("Provider ID")))
+                Assert.Equal(row("ProviderLink"), link.Text)
+            Next
             ' The second, shown after its save, is changed, then deleted.
             LoginTests.Answering(Sub() Toolbar(screen, "Edit"))
             link.Text = "http://127.0.0.1/sms3"
@@ -615,7 +731,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub AutoSmsSettingAsksForTheMessageOfATypeSentThenSavesIt()
+    Public Sub AutoSmsSettingAsksForTheMessageOfATypeSentThenSavesAndExportsIt()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
             Dim screen = Open(Of WindowsApplication1.frmAutosmsmailsetting)(menu, "mnuAutoSMSsetting")
@@ -628,6 +744,7 @@ Public Class AdminUtilitiesTests
             LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
             Dim saved = types().Select("nsmstype = 1").Single()
             Assert.Equal({"Y", "Welcome <CLIENTNAME>"}, {saved("CSENDSMS"), saved("CSMSMESSAGE")})
+            Assert.Contains("Welcome <CLIENTNAME>", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
@@ -637,7 +754,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub FormInventoryTakesInABatchOfFormsRefusesThemAgainAndDeletesIt()
+    Public Sub FormInventoryTakesInABatchChangesFindsAndExportsItRefusesItAgainAndDeletesIt()
         Using ftp As New FtpReceiver()
             Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
             Try
@@ -657,6 +774,17 @@ Public Class AdminUtilitiesTests
                 Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
                 Assert.Contains("INWARD.csv", ftp.Received)
                 Assert.Equal({"A101", "A102", "A103"}, forms().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("FORMNO"))).ToArray())
+                ' Edit: A102 ticked Destroy, with a remark; Browse finds the batch so changed; Excel lists the batches.
+                Dim serial = CStr(forms().Rows(0)("NSERIALNO"))
+                LoginTests.Answering(Sub() Toolbar(screen, "Edit"))
+                Dim torn = forms().Select("FORMNO = 'A102'").Single()
+                torn("DEL") = 1
+                torn("CREMARKS") = "H21 torn"
+                Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
+                OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:=serial)
+                torn = forms().Select("FORMNO = 'A102'").Single()
+                Assert.Equal({"DESTROYED", "H21 torn"}, {CStr(torn("CSTATUS")), CStr(torn("CREMARKS"))})
+                Assert.Contains(serial, OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
                 fill()
                 Assert.Contains("Form A101 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
                 ' Save again, its question closed unanswered (Cancel), gives up the add and shows the saved batch.
@@ -709,7 +837,7 @@ Public Class AdminUtilitiesTests
     End Sub
 
     <Fact>
-    Public Sub SetDummyFieldsDisablesAFieldAndShowsItDisabledAgain()
+    Public Sub SetDummyFieldsDisablesAFieldShowsItDisabledAgainAndExportsIt()
         Using ftp As New FtpReceiver()
             Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
             Try
@@ -720,6 +848,7 @@ Public Class AdminUtilitiesTests
                 Assert.Contains("Dummy Fields Updated Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
                 LoginTests.Answering(Sub() Toolbar(screen, "Refresh"))
                 Assert.Equal("Y", fields().Select("CCONTROLCAPTION = 'Dealer Code'").Single()("CDUMMYFIELD"))
+                Assert.Contains("Dealer Code", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
             Finally
                 For Each f In menu.MdiChildren
                     f.Dispose()
@@ -906,7 +1035,7 @@ Public Class AdminUtilitiesTests
     ''' <summary>Send SMS sends the default message to a client it lists, through the gateway of provider 5 (here a
     ''' small one on 127.0.0.1 that answers success), and logs the message with the gateway's answer.</summary>
     <Fact>
-    Public Sub SendSmsSendsToATickedClientThroughTheGatewayAndLogsIt()
+    Public Sub SendSmsSendsToATickedClientThroughTheGatewayLogsAndExportsIt()
         Dim execute = Sub(sql As String) GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {sql})
         Dim sent As New List(Of String)
         Using gateway As New HttpListener()
@@ -944,6 +1073,7 @@ Public Class AdminUtilitiesTests
                 Assert.Equal({"9800000001 Your account is opened"}, sent)
                 Dim logged = table("grconViewLog").Select("[Client Code] = 'C0001'").Last()
                 Assert.Equal({"9800000001", "Message Sent Successfully"}, {logged("Mobile No"), logged("Returned Message")})
+                Assert.Contains("C0001", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
             Finally
                 For Each f In menu.MdiChildren
                     f.Dispose()
