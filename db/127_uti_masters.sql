@@ -390,3 +390,49 @@ BEGIN
     icbankname, icbankacno, icbankmicrcode, icifscrtgscd, icbranchbackoffice, icbranchzone, icbranchregion);
   oresult := CASE WHEN upper(icuact) = 'I' THEN '99Record Saved Successfully' ELSE '99Record Updated Successfully' END;
 END $$;
+
+-- Agent master (FrmAgentMaster): the agents with their permanent and correspondence addresses (cities and states of the
+-- UTI masters), PAN, bank, the sales manager and RSM (employees of those grades) they are mapped to. Its new code is
+-- the highest numeric one plus one, read with Oracle's one-argument TO_NUMBER; the state a user names must be one of
+-- tblcmstates (db/117), which the screen reads with its number.
+CREATE FUNCTION zensatro.to_number(text) RETURNS numeric LANGUAGE sql IMMUTABLE AS $$ SELECT trim($1)::numeric $$;
+ALTER TABLE zensatro.tblcmstates ADD COLUMN IF NOT EXISTS nstatecode numeric;
+CREATE TABLE zensatro.tblagent (
+  cagentcode varchar(10) PRIMARY KEY, cagentfirstname varchar(50), cagentmiddlename varchar(50), cagentlastname varchar(50),
+  cpermanentaddress1 varchar(100), cpermanentaddress2 varchar(100), cpermanentaddress3 varchar(100), cpermanentcity varchar(60),
+  cpermanentstate varchar(60), cpermanentpincode varchar(10), cpermanentemailaddress varchar(100),
+  ccorrespondenceaddress1 varchar(100), ccorrespondenceaddress2 varchar(100), ccorrespondenceaddress3 varchar(100),
+  ccorrespondencecity varchar(60), ccorrespondencestate varchar(60), ccorrespondencepincode varchar(10),
+  ccorrespondenceemail varchar(100), cpannumber varchar(10), caddressproof varchar(60), cmappedtosmcode varchar(10),
+  cqualification varchar(60), dissuedate date, cbankname varchar(60), cbankbranch varchar(60), cbankaccountno varchar(30),
+  caccounttype varchar(20), ctelnumber varchar(20), cmobilenumber varchar(20), ddateofbirth date, crsmcode varchar(10));
+
+-- Adds (I), changes (U) or deletes (D) an agent; dates come as dd-Mon-yyyy, empty when not given.
+CREATE PROCEDURE zensatro.sp_agent(OUT oresult varchar, iuact varchar, icagentcode varchar, icagentfirstname varchar,
+    icagentmiddlename varchar, icagentlastname varchar, icpermanentaddress1 varchar, icpermanentaddress2 varchar,
+    icpermanentaddress3 varchar, icpermanentcity varchar, icpermanentstate varchar, icpermanentpincode varchar,
+    icpermanentemailaddress varchar, iccorrespondenceaddress1 varchar, iccorrespondenceaddress2 varchar,
+    iccorrespondenceaddress3 varchar, iccorrespondencecity varchar, iccorrespondencestate varchar,
+    iccorrespondencepincode varchar, iccorrespondenceemail varchar, icpannumber varchar, icaddressproof varchar,
+    icmappedtosmcode varchar, icqualification varchar, idissuedate varchar, icbankname varchar, icbankbranch varchar,
+    icbankaccountno varchar, icaccounttype varchar, ictelnumber varchar, icmobilenumber varchar, iddateofbirth varchar,
+    icrsmcode varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  lccode varchar := trim(coalesce(icagentcode, ''));
+  lfound boolean;
+BEGIN
+  IF lccode = '' THEN oresult := '98Agent Code cannot be blank'; RETURN; END IF;
+  lfound := EXISTS (SELECT 1 FROM zensatro.tblagent WHERE cagentcode = lccode);
+  IF upper(iuact) = 'I' AND lfound THEN oresult := '98Agent Code ' || lccode || ' already exists'; RETURN; END IF;
+  IF upper(iuact) <> 'I' AND NOT lfound THEN oresult := '98Agent Code ' || lccode || ' does not exist'; RETURN; END IF;
+  DELETE FROM zensatro.tblagent WHERE cagentcode = lccode;
+  IF upper(iuact) = 'D' THEN oresult := '99Record Deleted Successfully'; RETURN; END IF;
+  INSERT INTO zensatro.tblagent VALUES (lccode, icagentfirstname, icagentmiddlename, icagentlastname, icpermanentaddress1,
+    icpermanentaddress2, icpermanentaddress3, icpermanentcity, icpermanentstate, icpermanentpincode, icpermanentemailaddress,
+    iccorrespondenceaddress1, iccorrespondenceaddress2, iccorrespondenceaddress3, iccorrespondencecity, iccorrespondencestate,
+    iccorrespondencepincode, iccorrespondenceemail, icpannumber, icaddressproof, icmappedtosmcode, icqualification,
+    to_date(nullif(trim(idissuedate), ''), 'DD-Mon-YYYY'), icbankname, icbankbranch, icbankaccountno, icaccounttype,
+    ictelnumber, icmobilenumber, to_date(nullif(trim(iddateofbirth), ''), 'DD-Mon-YYYY'), icrsmcode);
+  oresult := CASE WHEN upper(iuact) = 'I' THEN '99Record Saved Successfully' ELSE '99Record Updated Successfully' END;
+END $$;

@@ -263,6 +263,46 @@ Public Class UtiMastersTests
     End Sub
 
     ''' <summary>
+    ''' The agent master through its toolbar: Add gives the next agent code, the agent's names, address, PAN and mobile,
+    ''' Save through SP_AGENT; Browse finds it again, Edit renames it, Excel lists it, Delete drops it.
+    ''' </summary>
+    <Fact>
+    Public Sub AgentMasterAddsFindsModifiesExportsAndDeletesThroughItsToolbar()
+        Dim opened = Masters.Opened("mnuagent", "FrmAgentMaster")
+        Dim screen = opened.Screen
+        Try
+            Dim before = Masters.Rows("select coalesce(max(cagentcode::numeric), 700000) + 1 from tblagent").Rows(0)(0)
+            Masters.Click(screen, "Add")
+            Dim code = CStr(Masters.Member(screen, "ctxtAgentcode").Text)
+            Assert.Equal(CStr(before), code)
+            For Each field In {("ctxtAgentFirstName", "Ravi"), ("ctxtAgentLastName", "Kumar"), ("ctxtAgentAddress1", "Andheri"),
+                               ("ctxtPANNumber", "ABCDE2727F"), ("ctxtAgentMobile", "9820027000")}
+                Masters.Type(screen, field.Item1, field.Item2)
+            Next
+            CType(Masters.Member(screen, "dtxtDateofBirth"), DevExpress.XtraEditors.DateEdit).DateTime = New Date(1990, 3, 5)
+            Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Masters.Click(screen, "Save"))
+            Dim row = Masters.Rows($"select cagentfirstname, cagentlastname, cpannumber, ddateofbirth from tblagent where cagentcode = '{code}'").Rows(0)
+            Assert.Equal({"Ravi", "Kumar", "ABCDE2727F", "05/03/1990"}, row.ItemArray.Select(Function(v) CStr(v)))
+
+            Masters.Type(screen, "ctxtAgentFirstName", "")
+            Masters.Click(screen, "Browse", pick:=code)
+            Assert.Equal("Ravi", CStr(Masters.Member(screen, "ctxtAgentFirstName").Text))
+            Masters.Click(screen, "Edit")
+            Masters.Type(screen, "ctxtAgentFirstName", "Ravindra")
+            Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, Masters.Click(screen, "Save"))
+            Assert.Equal("Ravindra", CStr(Masters.Rows($"select cagentfirstname from tblagent where cagentcode = '{code}'").Rows(0)(0)))
+            Assert.Contains("Ravindra", Masters.Click(screen, "Excel"))
+
+            Masters.Click(screen, "Browse", pick:=code)
+            Assert.Equal({"Do You Want To Delete", "Master Details Deleted Successfully"}, Masters.Click(screen, "Delete"))
+            Assert.Equal(0, Masters.Rows($"select 1 from tblagent where cagentcode = '{code}'").Rows.Count)
+        Finally
+            Masters.Leave(opened)
+            Execute("delete from tblagent where cpannumber = 'ABCDE2727F'")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The RM master through its toolbar: Add gives the next employee code, the RM is saved, found again with
     ''' Browse, renamed and deleted.
     ''' </summary>
@@ -307,9 +347,8 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
-    ''' <summary>The agent master, User Level Setting, User Group Master and the three approvals open from their menu items and close on Exit.</summary>
+    ''' <summary>User Level Setting, User Group Master and the three approvals open from their menu items and close on Exit.</summary>
     <Theory>
-    <InlineData("mnuagent", "FrmAgentMaster")>
     <InlineData("mnuUtiuserlevel", "frmUtiUserMenuRole")>
     <InlineData("mnuUtiUserGroupMast", "frmutigroupmaster")>
     <InlineData("mnuutiGroupVerify", "frmutiusergroupverify")>
