@@ -392,27 +392,30 @@ Public Class UtiMastersTests
     End Sub
 
     ''' <summary>
-    ''' User Group Approval lists the groups waiting for approval; the user ticks one and saves: the screen's file goes by
-    ''' FTP to the approval procedure and the group is approved.
+    ''' The group, user level and profile approvals list what waits for approval; the user ticks one and saves: the
+    ''' screen's file goes by FTP to the approval procedure and the group (user, profile) is approved.
     ''' </summary>
-    <Fact>
-    Public Sub GroupApprovalApprovesTheTickedGroup()
+    <Theory>
+    <InlineData("mnuutiGroupVerify", "tblutigroup", "cgroupid", "GRP27")>
+    <InlineData("mnuutiUserlevelVerify", "tblutiuser", "cuserid", "USR27A")>
+    <InlineData("mnuutiProfileVerify", "tblutioraprofile", "cprofileid", "PRF27")>
+    Public Sub ApprovalApprovesTheTickedRow(item As String, table As String, key As String, id As String)
         Using New AdminUtilitiesTests.FtpReceiver()
             Dim menu = Masters.LoggedInMenu()
             LoginTests.Answering(Sub() menu.Dispose())
             Dim execute = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
-            execute.Invoke(Nothing, {"insert into tblutigroup (cgroupid, cgroupname, capproved) values ('GRP27', 'TELLERS', 'N')"})
-            Dim opened = Masters.Opened("mnuutiGroupVerify", "frmutiusergroupverify")
+            execute.Invoke(Nothing, {$"insert into {table} ({key}, capproved) values ('{id}', 'N')"})
+            Dim opened = Masters.Opened(item, "frmutiusergroupverify")
             Dim screen = opened.Screen
             Try
                 Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Masters.Member(screen, "grvwClient")
-                view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "CUSERGROUPID")) = "GRP27"), "NSELECTED", 1D)
+                view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "CUSERGROUPID")) = id), "NSELECTED", 1D)
                 Dim saved = Masters.Click(screen, "Save")
                 Assert.True(saved.Any(Function(m) m.Contains("Updated Successfully")), String.Join("|", saved))
-                Assert.Equal("Y", CStr(Masters.Rows("select capproved from tblutigroup where cgroupid = 'GRP27'").Rows(0)(0)))
+                Assert.Equal("Y", CStr(Masters.Rows($"select capproved from {table} where {key} = '{id}'").Rows(0)(0)))
             Finally
                 Masters.Leave(opened)
-                execute.Invoke(Nothing, {"delete from tblutigroup where cgroupid = 'GRP27'"})
+                execute.Invoke(Nothing, {$"delete from {table} where {key} = '{id}'"})
             End Try
         End Using
     End Sub
