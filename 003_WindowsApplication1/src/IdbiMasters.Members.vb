@@ -37,6 +37,15 @@ Partial Public Class frmidbidealermast
         mStrQuery = " Select tblidbistate.cStatecode as CSTATECODE, tblidbistate.cStatename as CSTATE from tblidbistate tblidbistate "
         LD_FillLookUpCombo(leStateMast, mStrQuery, gcUserId, gcUserPass, gcDatastring(0), Nothing)
     End Sub
+
+    ''' <summary>The toolbar's Excel (which no piece handled): the dealers in the spreadsheet window, as the DSA master has it.</summary>
+    Private Sub frmidbidealermast_frmExcel() Handles Me.frmExcel
+        Try
+            FrmSpreadSheet.ShowDocument(LD_DataTable(" Select * from tblidbidealer order by cdealercode ", gcUserId, gcUserPass, gcDataString(0), ""), Me, True, Nothing, Nothing, False, True, False)
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+        End Try
+    End Sub
 End Class
 
 Partial Public Class frmidbiteamleaderagentmast

@@ -66,6 +66,8 @@ Public Class IdbiMastersTests
             Dim updated = OtherMastersTests.Click(screen, "Save")
             Assert.True(updated.Contains("Record Updated Successfully"), String.Join("|", updated))
             Assert.Equal(changedText, CStr(Rows($"select {nameColumn} from {table} where {codeColumn} = '{first}'").Rows(0)(0)))
+            ' Where the toolbar offers Excel, the export window lists the master with the changed name.
+            If OtherMastersTests.HasButton(screen, "Excel") Then Assert.Contains(changedText, OtherMastersTests.Click(screen, "Excel"))
 
             OtherMastersTests.Click(screen, "Browse", pick:=second)
             OtherMastersTests.Click(screen, "Delete")

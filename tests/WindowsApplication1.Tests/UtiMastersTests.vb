@@ -338,6 +338,7 @@ Public Class UtiMastersTests
             Dim changed = Masters.Click(screen, "Save")
             Assert.True(changed.Any(Function(m) m.Contains("Updated")), String.Join("|", changed))
             Assert.Equal("Ravi", CStr(Masters.Rows("select crmname from tblrmutimaster where crmcode = '1'").Rows(0)(0)))
+            Assert.Contains("Ravi", Masters.Click(screen, "Excel"))
 
             Masters.Click(screen, "Delete")
             Assert.Equal(0, Masters.Rows("select 1 from tblrmutimaster where crmcode = '1'").Rows.Count)
