@@ -368,7 +368,8 @@ Public Class UtiMastersTests
 
     ''' <summary>
     ''' User Level Setting adds a user: Add, the user's id, name, password (twice) and approved group, Save; the user
-    ''' waits for approval in tblutiuser and has a login.
+    ''' waits for approval in tblutiuser and has a login. Browse finds the user, Edit renames it, Excel lists it, Delete
+    ''' drops it with its login.
     ''' </summary>
     <Fact>
     Public Sub UserLevelSettingAddsAUserForApproval()
@@ -387,8 +388,20 @@ Public Class UtiMastersTests
             Dim user = Masters.Rows("select cusername, capproved, cgroupid from tblutiuser where cuserid = 'UTIUSR27'").Rows(0)
             Assert.Equal({"Meera", "N", "ADMIN"}, user.ItemArray.Select(Function(v) CStr(v)))
             Assert.Equal(1, Masters.Rows("select 1 from pg_roles where rolname = 'utiusr27'").Rows.Count)
+
+            Masters.Click(screen, "Browse", pick:="UTIUSR27")
+            Masters.Click(screen, "Edit")
+            Masters.Type(screen, "ctxtUserName", "Meera Iyer")
+            Dim changed = Masters.Click(screen, "Save")
+            Assert.True(changed.Any(Function(m) m.Contains("Saved Successfully")), String.Join("|", changed))
+            Assert.Equal("Meera Iyer", CStr(Masters.Rows("select cusername from tblutiuser where cuserid = 'UTIUSR27'").Rows(0)(0)))
+            Assert.Contains("Meera Iyer", Masters.Click(screen, "Excel"))
+            Masters.Click(screen, "Delete")
+            Assert.Equal(0, Masters.Rows("select 1 from tblutiuser where cuserid = 'UTIUSR27'").Rows.Count)
+            Assert.Equal(0, Masters.Rows("select 1 from pg_roles where rolname = 'utiusr27'").Rows.Count)
         Finally
             Masters.Leave(opened)
+            Execute("delete from tblutiuser where cuserid = 'UTIUSR27'")
         End Try
     End Sub
 
