@@ -471,3 +471,73 @@ INSERT INTO zensatro.tblclientinward (nserialno, cclientcode, cclientfirstname, 
     cdoctype, crejectionid, cbranchcode, cmaker, cpannumber, nentrymethod) VALUES
 (9291, 'INW0091', 'MEERA', 1, 'R', current_date, 1, '91,92', 'BR01', 'CCMADMIN', 'ABCPM9291K', 1),
 (9292, 'INW0092', 'KIRAN', 1, 'I', current_date, 2, NULL, 'BR02', 'CCMADMIN', 'ABCPK9292K', 1);
+
+-- The tele-caller / auditor report (TeleAuditorRpt) reads the auditor's remarks of the inward audit; the UID
+-- authentication report (UtiUIDAuthDetailsRpt) the authentication of each client's UID (tbluidauthdet) beside the
+-- clients' details (vwcldetails: each client with its LD and demat codes, PAN, gender, birth date and UID); the CIP
+-- report (CIPClientDetails) the clients' suitability assessments (tblutispecificsa); the CDD report
+-- (CDDClientDetailsRpt) the clients' CDD details (tblclcdddetails).
+CREATE TABLE IF NOT EXISTS zensatro.tbluidauthdet (ncommonclientnumber numeric);
+CREATE TABLE IF NOT EXISTS zensatro.tblutispecificsa (ncommonclientnumber numeric);
+CREATE TABLE IF NOT EXISTS zensatro.tblldclcostinfo (ncommonclientnumber numeric);
+CREATE TABLE IF NOT EXISTS zensatro.tblclcdddetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblclientinwardaudit ADD COLUMN IF NOT EXISTS oldcauditorremarks varchar(4000),
+    ADD COLUMN IF NOT EXISTS newcauditorremarks varchar(4000);
+ALTER TABLE zensatro.tbluidauthdet ADD COLUMN IF NOT EXISTS cuid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cauthflag varchar(4000), ADD COLUMN IF NOT EXISTS cauthreason varchar(4000),
+    ADD COLUMN IF NOT EXISTS dstatusdate timestamp, ADD COLUMN IF NOT EXISTS cgendercode varchar(4000),
+    ADD COLUMN IF NOT EXISTS coption varchar(4000);
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS dmodifieddate timestamp;
+ALTER TABLE zensatro.tblutispecificsa ADD COLUMN IF NOT EXISTS cpannumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS csaflag varchar(4000), ADD COLUMN IF NOT EXISTS ddateofsa timestamp,
+    ADD COLUMN IF NOT EXISTS nsascore numeric, ADD COLUMN IF NOT EXISTS ddateofsanew timestamp,
+    ADD COLUMN IF NOT EXISTS cadminpsid varchar(4000), ADD COLUMN IF NOT EXISTS cadminname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000);
+ALTER TABLE zensatro.tblcldetails ADD COLUMN IF NOT EXISTS ddateofbirth timestamp,
+    ADD COLUMN IF NOT EXISTS cgendercode varchar(4000), ADD COLUMN IF NOT EXISTS cuidno varchar(4000);
+ALTER TABLE zensatro.tblclientinward ADD COLUMN IF NOT EXISTS ctransmittedby varchar(4000),
+    ADD COLUMN IF NOT EXISTS daccountopendate timestamp;
+ALTER TABLE zensatro.tblldclcostinfo ADD COLUMN IF NOT EXISTS cstatus varchar(4000);
+ALTER TABLE zensatro.tblclcdddetails ADD COLUMN IF NOT EXISTS cpannumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctype varchar(4000), ADD COLUMN IF NOT EXISTS centitycode varchar(4000),
+    ADD COLUMN IF NOT EXISTS dcddopendate timestamp, ADD COLUMN IF NOT EXISTS cclientcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientname varchar(4000), ADD COLUMN IF NOT EXISTS cclientstatus varchar(4000),
+    ADD COLUMN IF NOT EXISTS daccountopendon timestamp, ADD COLUMN IF NOT EXISTS cuccclientcategory varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbranchname varchar(4000), ADD COLUMN IF NOT EXISTS dreviewdate timestamp,
+    ADD COLUMN IF NOT EXISTS dnextreviewdate timestamp, ADD COLUMN IF NOT EXISTS crisktype varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpepflag varchar(4000), ADD COLUMN IF NOT EXISTS cpeppan varchar(4000),
+    ADD COLUMN IF NOT EXISTS criskreason1 varchar(4000), ADD COLUMN IF NOT EXISTS criskreason2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS csarremark varchar(4000), ADD COLUMN IF NOT EXISTS cdeticaremark varchar(4000),
+    ADD COLUMN IF NOT EXISTS ncurrentaum numeric, ADD COLUMN IF NOT EXISTS creviewedby varchar(4000),
+    ADD COLUMN IF NOT EXISTS capprovedby varchar(4000), ADD COLUMN IF NOT EXISTS capprovedesignation varchar(4000),
+    ADD COLUMN IF NOT EXISTS dapprovaldate timestamp, ADD COLUMN IF NOT EXISTS ccategorychangepanflag varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccategorychangepan varchar(4000), ADD COLUMN IF NOT EXISTS coldrisktype varchar(4000),
+    ADD COLUMN IF NOT EXISTS dchangesdate timestamp, ADD COLUMN IF NOT EXISTS cdocumentsubmitted varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdeficientflag varchar(4000);
+CREATE VIEW zensatro.vwcldetails AS
+SELECT m.ncommonclientnumber, m.cclientcode, m.cclientname AS cname, l.cowncode AS cclientid, c.cclientboid AS cdematid,
+       'First Holder'::varchar AS clevel, d.cpannumber, d.cgendercode, d.ddateofbirth, d.cuidno AS uidno
+  FROM zensatro.tblclmast m JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblcdslcldetails c ON c.ncommonclientnumber = m.ncommonclientnumber;
+-- Oracle's date arithmetic: ADD_MONTHS of a date and a number of months; a difference of two dates is a number of days
+-- (NVL of it, ROUND of it).
+CREATE FUNCTION zensatro.add_months(day timestamp, months numeric) RETURNS timestamp LANGUAGE sql IMMUTABLE AS $$
+  SELECT day + make_interval(months => trunc(months)::integer)
+$$;
+CREATE FUNCTION zensatro.nvl(days interval, otherwise integer) RETURNS numeric LANGUAGE sql IMMUTABLE AS $$
+  SELECT coalesce(extract(epoch FROM days) / 86400, otherwise)
+$$;
+CREATE FUNCTION zensatro.round(days interval) RETURNS numeric LANGUAGE sql IMMUTABLE AS $$
+  SELECT round(extract(epoch FROM days) / 86400)
+$$;
+UPDATE zensatro.tblcldetails SET cgendercode = 'M', ddateofbirth = DATE '1980-06-15', cuidno = '999988887777'
+ WHERE ncommonclientnumber = 2;
+INSERT INTO zensatro.tbluidauthdet (ncommonclientnumber, cuid, cauthflag, cauthreason, dstatusdate, cgendercode, coption)
+VALUES (2, '999988887777', 'Y', 'AUTHENTICATED', now(), 'M', 'B');
+UPDATE zensatro.tblclmast SET dmodifieddate = now() WHERE cclientcode = 'C0002';
+INSERT INTO zensatro.tblutispecificsa (ncommonclientnumber, cpannumber, csaflag, ddateofsa, nsascore, cadminname,
+    cbranchcode) VALUES (2, 'ABCPD5678L', 'Y', now(), 42, 'SA ADMIN', 'BR01');
+INSERT INTO zensatro.tblclcdddetails (ncommonclientnumber, cpannumber, ctype, dcddopendate, cclientcode, cclientname,
+    crisktype, dnextreviewdate) VALUES (2, 'ABCPD5678L', 'First Holder', now(), 'C0002', 'VIKRAM DESAI', 'HIGH',
+    current_date + 365);

@@ -212,6 +212,31 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    ''' <summary>The report items that report the kind typed into the screen's report box (CboReport, which no piece of the
+    ''' program fills), with the kind, a column and a value one of the rows of db/129 shows.</summary>
+    Public Shared ReadOnly Property RptAllNamedReports As TheoryData(Of String, String, String, String)
+        Get
+            Return New TheoryData(Of String, String, String, String) From {
+                {"mnurptTeleAuditor", "Telecaller / Auditor Report", "Form Code", "INW0092"},
+                {"mnuRptUtiUIDAuth", "UID Auth Status", "Client Code", "C0002"},
+                {"mnuRptutiCIP", "CIP Report", "SA Score", "42"},
+                {"mnuCDDClientDetilsRpt", "CDD Report", "PAN Number", "ABCPD5678L"}}
+        End Get
+    End Property
+
+    <Theory, MemberData(NameOf(RptAllNamedReports))>
+    Public Sub CommonReportListsTheRowsOfTheReportTypedInItsReportBox(item As String, report As String, column As String, value As String)
+        Using menu = LoggedInMenu()
+            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
+            CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
+            CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
+            CType(Member(screen, "CboReport"), DevExpress.XtraEditors.ComboBoxEdit).Text = report
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmRefresh")))
+            Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Contains(value, Enumerable.Range(0, grid.RowCount).Select(Function(i) Convert.ToString(grid.GetRowCellValue(i, column))))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ClientReportShowsTheTransmittedClientsAndExportsThem()
         Using menu = LoggedInMenu()
@@ -284,6 +309,23 @@ Public Class ReportsTests
             Assert.Empty(shown)
         End Using
     End Sub
+    ''' <summary>The SSL MIS and STCI WMS reports open from their menu items; their lookups read tables of other programs,
+    ''' so their loads show the program's error messages (README, report screens).</summary>
+    <Theory>
+    <InlineData("mnuRptSSLMIS", GetType(WindowsApplication1.frmSSLMISReport))>
+    <InlineData("mnuSTCIwmsReport", GetType(WindowsApplication1.frmSTCIwmsReport))>
+    Public Sub OtherProgramsReportOpensForItsMenuItem(item As String, screen As Type)
+        Using menu = LoggedInMenu()
+            Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
+            Application.DoEvents()
+            Assert.Contains(menu.MdiChildren, Function(f) f.GetType() Is screen AndAlso f.Visible)
+            Assert.NotEmpty(shown)
+            For Each f In menu.MdiChildren.Where(Function(x) x.GetType() Is screen)
+                f.Dispose()
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ClientWiseAuditListsAClientsChangesAndExportsThem()
         Using menu = LoggedInMenu()
