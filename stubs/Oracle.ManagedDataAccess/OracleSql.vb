@@ -276,10 +276,10 @@ Namespace Oracle.ManagedDataAccess.Client
             Return code
         End Function
 
-        ''' <summary>The name a FROM item is known by: its alias, else its table name without the owner and link.</summary>
+        ''' <summary>The name a FROM item is known by: its alias (also one written right after a subquery's parenthesis), else its table name without the owner and link.</summary>
         Private Function TableAlias(item As String) As String
             Dim tokens = item.Split({" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
-            If tokens.Length >= 2 Then Return tokens(tokens.Length - 1)
+            If tokens.Length >= 2 Then Return tokens(tokens.Length - 1).Substring(tokens(tokens.Length - 1).LastIndexOf(")"c) + 1)
             Return item.Substring(item.LastIndexOf("."c) + 1).Split("@"c)(0)
         End Function
 

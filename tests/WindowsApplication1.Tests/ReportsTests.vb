@@ -220,7 +220,8 @@ Public Class ReportsTests
                 {"mnurptTeleAuditor", "Telecaller / Auditor Report", "Form Code", "INW0092"},
                 {"mnuRptUtiUIDAuth", "UID Auth Status", "Client Code", "C0002"},
                 {"mnuRptutiCIP", "CIP Report", "SA Score", "42"},
-                {"mnuCDDClientDetilsRpt", "CDD Report", "PAN Number", "ABCPD5678L"}}
+                {"mnuCDDClientDetilsRpt", "CDD Report", "PAN Number", "ABCPD5678L"},
+                {"mnurptFATCA", "FATCA Details Report", "Source Of Wealth", "SALARY"}}
         End Get
     End Property
 
