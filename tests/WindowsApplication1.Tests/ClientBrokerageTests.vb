@@ -253,9 +253,36 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
-    ''' <summary>Brokerage slab verify saves: the code ticked goes by file and FTP to SP_BROKERAGEVERIFY, which verifies it.</summary>
+    ''' <summary>Modified brokerage client verification: a grid with only Reject ticked is nothing to save; the screen says so and sends nothing.</summary>
     <Fact>
-    Public Sub BrokerageSlabVerifyVerifiesACode()
+    Public Sub ClientVerificationWithOnlyARejectSavesNothing()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuclverifyforbrokmodification", shown)
+        Try
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBrokVerifyClient")
+                LoginTests.Answering(Sub()
+                                         Raise(Field(Of DevExpress.XtraEditors.DateEdit)(screen, "ddptodt"), "OnValidated", EventArgs.Empty)
+                                         Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                     End Sub)
+                grid.SetRowCellValue(grid.LocateByValue("CLDOWNCODE", "OWN2401"), "NREJECT", 1D)
+                Assert.Contains("No Records to save", OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick()))
+                Assert.Empty(ftp.Received)
+                Assert.Equal("I", OtherMastersTests.Rows("select cstatus from tblldbrokclmast where cldowncode = 'OWN2401'").Rows(0)(0))
+            End Using
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Brokerage slab verify saves: the code ticked Verify (Reject) goes by file and FTP to SP_BROKERAGEVERIFY, which
+    ''' verifies (rejects) it, and it leaves the list.
+    ''' </summary>
+    <Theory>
+    <InlineData("NB2402", "NVERIFY", "V")>
+    <InlineData("NB2403", "NREJECT", "R")>
+    Public Sub BrokerageSlabVerifyVerifiesOrRejectsACode(code As String, tick As String, status As String)
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu("mnuBrokslabverify", shown)
         Try
@@ -267,12 +294,12 @@ Public Class ClientBrokerageTests
                                          Raise(type, "OnValidated", EventArgs.Empty)
                                          Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
                                      End Sub)
-                grid.SetRowCellValue(grid.LocateByValue("CBROKCODE", "NB2402"), "NVERIFY", 1D)
+                grid.SetRowCellValue(grid.LocateByValue("CBROKCODE", code), tick, 1D)
                 Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
                 Assert.Contains("brokerageverify.csv", ftp.Received)
                 Assert.Contains(saved, Function(text) text.Contains("Successfully"))
-                Assert.Equal("V", OtherMastersTests.Rows("select cstatus from tblccmbrokmast where cbrokcode = 'NB2402'").Rows(0)(0))
-                Assert.True(grid.LocateByValue("CBROKCODE", "NB2402") < 0)
+                Assert.Equal(status, OtherMastersTests.Rows("select cstatus from tblccmbrokmast where cbrokcode = '" & code & "'").Rows(0)(0))
+                Assert.True(grid.RowCount = 0 OrElse grid.LocateByValue("CBROKCODE", code) < 0)
             End Using
         Finally
             Close(screen)
@@ -363,18 +390,49 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
     ''' <summary>
-    ''' Brokerage variation (another program's screen) opens from its menu item with only its firm input open; its lists
-    ''' are TORVEDOR's getBrokerageVariation (the hidden string table) and its save another program's web service.
+    ''' Brokerage variation (another program's screen) opens from its menu item with only its firm input open, and Exit
+    ''' closes it after its question; its lists are TORVEDOR's getBrokerageVariation (the hidden string table) and its
+    ''' save another program's web service.
     ''' </summary>
     <Fact>
     Public Sub BrokerageVariationOpensFromItsMenuItem()
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu("mnuBrokVariation", shown)
+        Dim menu = CType(screen.MdiParent, WindowsApplication1.frmMenu)
         Try
             Assert.Equal("frmBrokVariation", screen.GetType().Name)
             Assert.True(screen.Visible, String.Join("|", shown))
             Assert.Empty(shown)
             Assert.False(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leExchange").Enabled)
+            ' Exit asks first, then closes the screen.
+            Dim asked = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdexit").PerformClick())
+            Assert.Single(asked)
+            Assert.False(screen.Visible)
+        Finally
+            LoginTests.Answering(Sub()
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Client brokerage updation: Browse picks a client, whose L&D firm is chosen and whose grids show its codes per
+    ''' exchange, book type and product: the jobbing grid its own code (JOB01 on the NSE normal book) and NIL for the
+    ''' firm's other book group.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientBrokerageUpdationShowsAClientsBrokerage()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuClientBrokUpdation", shown)
+        Try
+            Dim found = OtherMastersTests.Click(screen, "Browse", pick:="CB2406")
+            Assert.True("CB2406" = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtclientcode").Text, String.Join("|", found))
+            Assert.Equal("1", CStr(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirm").EditValue))
+            Dim jobbing = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldjobbingbrokerage")
+            Dim codes = Enumerable.Range(0, jobbing.RowCount).Select(Function(r) CStr(jobbing.GetRowCellValue(r, "CBOOKTYPE")).Trim() & ":" & CStr(jobbing.GetRowCellValue(r, "CJOBBINGBROKCODE")).Trim()).ToList()
+            Assert.Equal({"NORMAL:JOB01", "TRADE FOR TRADE:NIL"}, codes)
+            Assert.Equal(2, Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwlddeliverybrokerage").RowCount)
         Finally
             Close(screen)
         End Try
