@@ -471,3 +471,251 @@ INSERT INTO zensatro.tblclientinward (nserialno, cclientcode, cclientfirstname, 
     cdoctype, crejectionid, cbranchcode, cmaker, cpannumber, nentrymethod) VALUES
 (9291, 'INW0091', 'MEERA', 1, 'R', current_date, 1, '91,92', 'BR01', 'CCMADMIN', 'ABCPM9291K', 1),
 (9292, 'INW0092', 'KIRAN', 1, 'I', current_date, 2, NULL, 'BR02', 'CCMADMIN', 'ABCPK9292K', 1);
+
+-- The tele-caller / auditor report (TeleAuditorRpt) reads the auditor's remarks of the inward audit; the UID
+-- authentication report (UtiUIDAuthDetailsRpt) the authentication of each client's UID (tbluidauthdet) beside the
+-- clients' details (vwcldetails: each client with its LD and demat codes, PAN, gender, birth date and UID); the CIP
+-- report (CIPClientDetails) the clients' suitability assessments (tblutispecificsa); the CDD report
+-- (CDDClientDetailsRpt) the clients' CDD details (tblclcdddetails).
+CREATE TABLE IF NOT EXISTS zensatro.tbluidauthdet (ncommonclientnumber numeric);
+CREATE TABLE IF NOT EXISTS zensatro.tblutispecificsa (ncommonclientnumber numeric);
+CREATE TABLE IF NOT EXISTS zensatro.tblldclcostinfo (ncommonclientnumber numeric);
+CREATE TABLE IF NOT EXISTS zensatro.tblclcdddetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblclientinwardaudit ADD COLUMN IF NOT EXISTS oldcauditorremarks varchar(4000),
+    ADD COLUMN IF NOT EXISTS newcauditorremarks varchar(4000);
+ALTER TABLE zensatro.tbluidauthdet ADD COLUMN IF NOT EXISTS cuid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cauthflag varchar(4000), ADD COLUMN IF NOT EXISTS cauthreason varchar(4000),
+    ADD COLUMN IF NOT EXISTS dstatusdate timestamp, ADD COLUMN IF NOT EXISTS cgendercode varchar(4000),
+    ADD COLUMN IF NOT EXISTS coption varchar(4000);
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS dmodifieddate timestamp;
+ALTER TABLE zensatro.tblutispecificsa ADD COLUMN IF NOT EXISTS cpannumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS csaflag varchar(4000), ADD COLUMN IF NOT EXISTS ddateofsa timestamp,
+    ADD COLUMN IF NOT EXISTS nsascore numeric, ADD COLUMN IF NOT EXISTS ddateofsanew timestamp,
+    ADD COLUMN IF NOT EXISTS cadminpsid varchar(4000), ADD COLUMN IF NOT EXISTS cadminname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000);
+ALTER TABLE zensatro.tblcldetails ADD COLUMN IF NOT EXISTS ddateofbirth timestamp,
+    ADD COLUMN IF NOT EXISTS cgendercode varchar(4000), ADD COLUMN IF NOT EXISTS cuidno varchar(4000);
+ALTER TABLE zensatro.tblclientinward ADD COLUMN IF NOT EXISTS ctransmittedby varchar(4000),
+    ADD COLUMN IF NOT EXISTS daccountopendate timestamp;
+ALTER TABLE zensatro.tblldclcostinfo ADD COLUMN IF NOT EXISTS cstatus varchar(4000);
+ALTER TABLE zensatro.tblclcdddetails ADD COLUMN IF NOT EXISTS cpannumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctype varchar(4000), ADD COLUMN IF NOT EXISTS centitycode varchar(4000),
+    ADD COLUMN IF NOT EXISTS dcddopendate timestamp, ADD COLUMN IF NOT EXISTS cclientcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientname varchar(4000), ADD COLUMN IF NOT EXISTS cclientstatus varchar(4000),
+    ADD COLUMN IF NOT EXISTS daccountopendon timestamp, ADD COLUMN IF NOT EXISTS cuccclientcategory varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbranchname varchar(4000), ADD COLUMN IF NOT EXISTS dreviewdate timestamp,
+    ADD COLUMN IF NOT EXISTS dnextreviewdate timestamp, ADD COLUMN IF NOT EXISTS crisktype varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpepflag varchar(4000), ADD COLUMN IF NOT EXISTS cpeppan varchar(4000),
+    ADD COLUMN IF NOT EXISTS criskreason1 varchar(4000), ADD COLUMN IF NOT EXISTS criskreason2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS csarremark varchar(4000), ADD COLUMN IF NOT EXISTS cdeticaremark varchar(4000),
+    ADD COLUMN IF NOT EXISTS ncurrentaum numeric, ADD COLUMN IF NOT EXISTS creviewedby varchar(4000),
+    ADD COLUMN IF NOT EXISTS capprovedby varchar(4000), ADD COLUMN IF NOT EXISTS capprovedesignation varchar(4000),
+    ADD COLUMN IF NOT EXISTS dapprovaldate timestamp, ADD COLUMN IF NOT EXISTS ccategorychangepanflag varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccategorychangepan varchar(4000), ADD COLUMN IF NOT EXISTS coldrisktype varchar(4000),
+    ADD COLUMN IF NOT EXISTS dchangesdate timestamp, ADD COLUMN IF NOT EXISTS cdocumentsubmitted varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdeficientflag varchar(4000);
+CREATE VIEW zensatro.vwcldetails AS
+SELECT m.ncommonclientnumber, m.cclientcode, m.cclientname AS cname, l.cowncode AS cclientid, c.cclientboid AS cdematid,
+       'First Holder'::varchar AS clevel, d.cpannumber, d.cgendercode, d.ddateofbirth, d.cuidno AS uidno
+  FROM zensatro.tblclmast m JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblcdslcldetails c ON c.ncommonclientnumber = m.ncommonclientnumber;
+-- Oracle's date arithmetic: ADD_MONTHS of a date and a number of months; a difference of two dates is a number of days
+-- (NVL of it, ROUND of it).
+CREATE FUNCTION zensatro.add_months(day timestamp, months numeric) RETURNS timestamp LANGUAGE sql IMMUTABLE AS $$
+  SELECT day + make_interval(months => trunc(months)::integer)
+$$;
+CREATE FUNCTION zensatro.nvl(days interval, otherwise integer) RETURNS numeric LANGUAGE sql IMMUTABLE AS $$
+  SELECT coalesce(extract(epoch FROM days) / 86400, otherwise)
+$$;
+CREATE FUNCTION zensatro.round(days interval) RETURNS numeric LANGUAGE sql IMMUTABLE AS $$
+  SELECT round(extract(epoch FROM days) / 86400)
+$$;
+UPDATE zensatro.tblcldetails SET cgendercode = 'M', ddateofbirth = DATE '1980-06-15', cuidno = '999988887777'
+ WHERE ncommonclientnumber = 2;
+INSERT INTO zensatro.tbluidauthdet (ncommonclientnumber, cuid, cauthflag, cauthreason, dstatusdate, cgendercode, coption)
+VALUES (2, '999988887777', 'Y', 'AUTHENTICATED', now(), 'M', 'B');
+UPDATE zensatro.tblclmast SET dmodifieddate = now() WHERE cclientcode = 'C0002';
+INSERT INTO zensatro.tblutispecificsa (ncommonclientnumber, cpannumber, csaflag, ddateofsa, nsascore, cadminname,
+    cbranchcode) VALUES (2, 'ABCPD5678L', 'Y', now(), 42, 'SA ADMIN', 'BR01');
+INSERT INTO zensatro.tblclcdddetails (ncommonclientnumber, cpannumber, ctype, dcddopendate, cclientcode, cclientname,
+    crisktype, dnextreviewdate) VALUES (2, 'ABCPD5678L', 'First Holder', now(), 'C0002', 'VIKRAM DESAI', 'HIGH',
+    current_date + 365);
+
+-- The FATCA details report (ComrptFatca): each client's FATCA declaration (tblccmclfatcadetails, its POA and guardian
+-- rows tblccmclfatcapoagurdetails) with the KRA countries, ID proofs and the back office's lookups over @cmldlink
+-- (source of wealth, ISIC codes; the UCC category's tax status, which db/127's table lacks and db/990's link view shows).
+CREATE TABLE IF NOT EXISTS zensatro.tblldclcontactinfo (ncommonclientnumber numeric);
+CREATE TABLE IF NOT EXISTS zensatro.tblccmclfatcadetails (ncommonclientnumber numeric);
+CREATE TABLE IF NOT EXISTS zensatro.tblccmclfatcapoagurdetails (ncommonclientnumber numeric);
+CREATE TABLE ldbo.tblldsourceofwealthlookup (ccode varchar(4000), csourceofwealth varchar(4000));
+CREATE TABLE zensatro.tblccmkraidproof (cidproofcode varchar(4000), cidproofdesc varchar(4000));
+CREATE TABLE ldbo.tblccmclientisicmaster (clocalisiccode varchar(4000), cglobalisiccode varchar(4000),
+    clocalisicdesc varchar(4000), cglobalisicdes varchar(4000));
+ALTER TABLE zensatro.tblccmclfatcadetails ADD COLUMN IF NOT EXISTS ctaxresidence1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidence2 varchar(4000), ADD COLUMN IF NOT EXISTS ctaxresidence3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidence4 varchar(4000), ADD COLUMN IF NOT EXISTS ccountryofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfhcountryofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshcountryofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardiancountryofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoacountryofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxresidence1 varchar(4000), ADD COLUMN IF NOT EXISTS cshtaxresidence2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxresidence3 varchar(4000), ADD COLUMN IF NOT EXISTS cshtaxresidence4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxresidence1 varchar(4000), ADD COLUMN IF NOT EXISTS cthtaxresidence2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxresidence3 varchar(4000), ADD COLUMN IF NOT EXISTS cthtaxresidence4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardiannationalitycode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoanationalitycode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfhnationalitycode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshnationalitycode varchar(4000),
+    ADD COLUMN IF NOT EXISTS csourceofwealth varchar(4000), ADD COLUMN IF NOT EXISTS cidtype1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cidtype2 varchar(4000), ADD COLUMN IF NOT EXISTS cidtype3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cidtype4 varchar(4000), ADD COLUMN IF NOT EXISTS cshidtype1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshidtype2 varchar(4000), ADD COLUMN IF NOT EXISTS cshidtype3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshidtype4 varchar(4000), ADD COLUMN IF NOT EXISTS cthidtype1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthidtype2 varchar(4000), ADD COLUMN IF NOT EXISTS cthidtype3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthidtype4 varchar(4000), ADD COLUMN IF NOT EXISTS cfatcacategory varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshfatcacategory varchar(4000), ADD COLUMN IF NOT EXISTS cthfatcacategory varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonisiclocalcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonisicglobalcode varchar(4000), ADD COLUMN IF NOT EXISTS cdatasource varchar(4000),
+    ADD COLUMN IF NOT EXISTS caddresstype varchar(4000), ADD COLUMN IF NOT EXISTS cplaceofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccityortownofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccountryisdcode varchar(4000), ADD COLUMN IF NOT EXISTS ctaxpayidnumber1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxpayidnumber2 varchar(4000), ADD COLUMN IF NOT EXISTS ctaxpayidnumber3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxpayidnumber4 varchar(4000), ADD COLUMN IF NOT EXISTS ccorposervice varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxexemptcode varchar(4000), ADD COLUMN IF NOT EXISTS cffi_drnfeflag varchar(4000),
+    ADD COLUMN IF NOT EXISTS cgiinno varchar(4000), ADD COLUMN IF NOT EXISTS csponsoringentity varchar(4000),
+    ADD COLUMN IF NOT EXISTS cgiincode varchar(4000), ADD COLUMN IF NOT EXISTS cgiinexemcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnffecategory varchar(4000), ADD COLUMN IF NOT EXISTS cnffeactsubcategory varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnatureofbusiness varchar(4000),
+    ADD COLUMN IF NOT EXISTS clistedcompanyname varchar(4000), ADD COLUMN IF NOT EXISTS clistedexch varchar(4000),
+    ADD COLUMN IF NOT EXISTS cgaurdiancountryisdcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardiancityortownofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cholderisusresident varchar(4000),
+    ADD COLUMN IF NOT EXISTS cholderisuspermanentresident varchar(4000),
+    ADD COLUMN IF NOT EXISTS cholderisuscitizen varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereason1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereason2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereason3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereason4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereasonremark1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereasonremark2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereasonremark3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereasonremark4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccrsflag varchar(4000), ADD COLUMN IF NOT EXISTS dcrsdeclarationdt timestamp,
+    ADD COLUMN IF NOT EXISTS cpoacountryisdcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoacityortownofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshdatasource varchar(4000), ADD COLUMN IF NOT EXISTS cshaddresstype varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfhcountryisdcode varchar(4000), ADD COLUMN IF NOT EXISTS cshplaceofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfhcityortownofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxpayidnumber1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxpayidnumber2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxpayidnumber3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxpayidnumber4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshcorposervice varchar(4000), ADD COLUMN IF NOT EXISTS cshtaxexemptcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshffi_drnfeflag varchar(4000), ADD COLUMN IF NOT EXISTS cshgiinno varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshsponsoringentity varchar(4000), ADD COLUMN IF NOT EXISTS cshgiincode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshgiinexemcode varchar(4000), ADD COLUMN IF NOT EXISTS cshnffecategory varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshnffeactsubcategory varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshnatureofbusiness varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshlistedcompanyname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshlistedexch varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshholderisusresident varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshholderisuspermanentresident varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshholderisuscitizen varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxresidencereason1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxresidencereason2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxresidencereason3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxresidencereason4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxresidencereasonremark1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxresidencereasonremark2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxresidencereasonremark3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshtaxresidencereasonremark4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshcrsflag varchar(4000), ADD COLUMN IF NOT EXISTS dshcrsdeclarationdt timestamp,
+    ADD COLUMN IF NOT EXISTS cthdatasource varchar(4000), ADD COLUMN IF NOT EXISTS cthaddresstype varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshcityortownofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthplaceofbirth varchar(4000), ADD COLUMN IF NOT EXISTS cshcountryisdcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxpayidnumber1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxpayidnumber2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxpayidnumber3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxpayidnumber4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthcorposervice varchar(4000), ADD COLUMN IF NOT EXISTS cthtaxexemptcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthffi_drnfeflag varchar(4000), ADD COLUMN IF NOT EXISTS cthgiinno varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthsponsoringentity varchar(4000), ADD COLUMN IF NOT EXISTS cthgiincode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthgiinexemcode varchar(4000), ADD COLUMN IF NOT EXISTS cthnffecategory varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthnffeactsubcategory varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthnatureofbusiness varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthlistedcompanyname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthlistedexch varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthholderisusresident varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthholderisuspermanentresident varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthholderisuscitizen varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxresidencereason1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxresidencereason2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxresidencereason3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxresidencereason4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxresidencereasonremark1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxresidencereasonremark2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxresidencereasonremark3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthtaxresidencereasonremark4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthcrsflag varchar(4000), ADD COLUMN IF NOT EXISTS dthcrsdeclarationdt timestamp,
+    ADD COLUMN IF NOT EXISTS cnoncountryofreg varchar(4000), ADD COLUMN IF NOT EXISTS cnonffiflag varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonfficategory varchar(4000), ADD COLUMN IF NOT EXISTS cnonentity varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonentitycategory varchar(4000), ADD COLUMN IF NOT EXISTS cnongiinno varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonfatcastatus varchar(4000), ADD COLUMN IF NOT EXISTS cnonw8bene varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonusownerofpassivenffe varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonentitycrs varchar(4000), ADD COLUMN IF NOT EXISTS cnonw9 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonrecalcitrant varchar(4000), ADD COLUMN IF NOT EXISTS cnondeffatca varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonreporttoirs varchar(4000), ADD COLUMN IF NOT EXISTS cnonacholdertype varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonacholdersubtype varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnonnfesubtype varchar(4000), ADD COLUMN IF NOT EXISTS dnonsignaturedate timestamp;
+ALTER TABLE zensatro.tblccmclfatcapoagurdetails ADD COLUMN IF NOT EXISTS ccountryofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidence1 varchar(4000), ADD COLUMN IF NOT EXISTS ctaxresidence2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidence3 varchar(4000), ADD COLUMN IF NOT EXISTS ctaxresidence4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnationalitycode varchar(4000), ADD COLUMN IF NOT EXISTS csourceofwealth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cidtype1 varchar(4000), ADD COLUMN IF NOT EXISTS cidtype2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cidtype3 varchar(4000), ADD COLUMN IF NOT EXISTS cidtype4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfatcacategory varchar(4000), ADD COLUMN IF NOT EXISTS ctype varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdatasource varchar(4000), ADD COLUMN IF NOT EXISTS caddresstype varchar(4000),
+    ADD COLUMN IF NOT EXISTS cplaceofbirth varchar(4000), ADD COLUMN IF NOT EXISTS ctaxpayidnumber1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxpayidnumber2 varchar(4000), ADD COLUMN IF NOT EXISTS ctaxpayidnumber3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxpayidnumber4 varchar(4000), ADD COLUMN IF NOT EXISTS ccorposervice varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxexemptcode varchar(4000), ADD COLUMN IF NOT EXISTS cffi_drnfeflag varchar(4000),
+    ADD COLUMN IF NOT EXISTS cgiinno varchar(4000), ADD COLUMN IF NOT EXISTS csponsoringentity varchar(4000),
+    ADD COLUMN IF NOT EXISTS cgiincode varchar(4000), ADD COLUMN IF NOT EXISTS cgiinexemcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnffecategory varchar(4000), ADD COLUMN IF NOT EXISTS cnffeactsubcategory varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnatureofbusiness varchar(4000),
+    ADD COLUMN IF NOT EXISTS clistedcompanyname varchar(4000), ADD COLUMN IF NOT EXISTS clistedexch varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccityortownofbirth varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccountryisdcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cholderisusresident varchar(4000),
+    ADD COLUMN IF NOT EXISTS cholderisuspermanentresident varchar(4000),
+    ADD COLUMN IF NOT EXISTS cholderisuscitizen varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereason1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereason2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereason3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereason4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereasonremark1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereasonremark2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereasonremark3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxresidencereasonremark4 varchar(4000),
+    ADD COLUMN IF NOT EXISTS dcrsdeclarationdt timestamp;
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS cformstatus varchar(4000);
+ALTER TABLE zensatro.tblldclcontactinfo ADD COLUMN IF NOT EXISTS ddateofclosure timestamp;
+ALTER TABLE zensatro.tblcdslcldetails ADD COLUMN IF NOT EXISTS daccountclosingdate timestamp;
+ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS daccountclosingdate timestamp;
+ALTER TABLE zensatro.tbllducccategory ADD COLUMN IF NOT EXISTS ctaxstatuscode varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctaxstatusdesc varchar(4000);
+-- DECODE of a text with five pairs, without a default (the holder's address type).
+CREATE FUNCTION zensatro.decode(expr text, s1 text, r1 text, s2 text, r2 text, s3 text, r3 text, s4 text, r4 text,
+                                s5 text, r5 text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 THEN r1 WHEN expr IS NOT DISTINCT FROM s2 THEN r2
+              WHEN expr IS NOT DISTINCT FROM s3 THEN r3 WHEN expr IS NOT DISTINCT FROM s4 THEN r4
+              WHEN expr IS NOT DISTINCT FROM s5 THEN r5 END
+$$;
+INSERT INTO ldbo.tblldsourceofwealthlookup (ccode, csourceofwealth) VALUES ('01', 'SALARY'), ('02', 'BUSINESS');
+INSERT INTO zensatro.tblccmkraidproof (cidproofcode, cidproofdesc) VALUES ('C', 'PAN CARD');
+INSERT INTO ldbo.tblccmclientisicmaster (clocalisiccode, cglobalisiccode, clocalisicdesc, cglobalisicdes) VALUES
+('L01', 'G01', 'LOCAL TRADE', 'GLOBAL TRADE');
+INSERT INTO zensatro.tblccmclfatcadetails (ncommonclientnumber, ctaxresidence1, ccountryofbirth, csourceofwealth)
+VALUES (2, 'US', 'IN', '01');
