@@ -18,7 +18,7 @@ Partial Public Class FrmCDSLBranchMaster
     ''' Lnstr is the row of moDataTable to show and the navigator position to restore. When pFirmNo
     ''' is given, the matching firm row of the result is shown. Otherwise the first row is shown.
     ''' </summary>
-    Public Sub DisplayRecord(Optional ByVal Lnstr As Integer = 0, Optional ByVal pFirmNo As String = Nothing) Implements IZensatroOperation.DisplayRecord
+    Public Sub DisplayRecord(Optional ByVal Lnstr As Integer = 0, Optional ByVal pFirmNo As String = Nothing)
         If moDataTable.Rows.Count > 0 Then
             Dim lcSql As String = GetDisplayQuery()
             Dim loDt As DataTable

@@ -6,7 +6,7 @@ Imports DevExpress.XtraBars
 Imports DevExpress.Utils
 Public Class FrmCDSLCourierMaster
     Inherits FrmCDSLBase
-    Implements IZensatroOperation, IZensatroFindable
+    Implements IZensatroOperation
     Implements IOperationRole
 
 #Region "Class Level Variable Declaration"
@@ -324,40 +324,40 @@ Public Class FrmCDSLCourierMaster
 
     End Sub
 
-    Public Sub frmAdd() Implements IZensatroOperation.OnAdd
+    Public Sub frmAdd() Implements IZensatroOperation.frmAdd
         OnAdd()
     End Sub
 
-    Public Sub frmBrowse() Implements IZensatroOperation.OnBrowse
+    Public Sub frmBrowse() Implements IZensatroOperation.frmBrowse
         OnBrowse()
     End Sub
 
-    Public Sub frmDelete() Implements IZensatroOperation.OnDelete
+    Public Sub frmDelete() Implements IZensatroOperation.frmDelete
         OnDelete()
     End Sub
 
-    Public Sub frmEdit() Implements IZensatroOperation.OnEdit
+    Public Sub frmEdit() Implements IZensatroOperation.frmEdit
         OnEdit()
     End Sub
 
-    Public Sub frmExcel() Implements IZensatroOperation.OnExcel
+    Public Sub frmExcel() Implements IZensatroOperation.frmExcel
         OnExcel()
     End Sub
 
-    Public Sub frmExit() Implements IZensatroOperation.OnExit
+    Public Sub frmExit() Implements IZensatroOperation.frmExit
 
     End Sub
 
 
-    Public Sub frmFind() Implements IZensatroFindable.OnFind
+    Public Sub frmFind() Implements IZensatroOperation.frmFind
         OnFind()
     End Sub
 
-    Public Sub frmRefresh() Implements IZensatroOperation.OnRefresh
+    Public Sub frmRefresh() Implements IZensatroOperation.frmRefresh
 
     End Sub
 
-    Public Sub frmSave() Implements IZensatroOperation.OnSave
+    Public Sub frmSave() Implements IZensatroOperation.frmSave
         OnSave()
     End Sub
 
@@ -374,7 +374,7 @@ Public Class FrmCDSLCourierMaster
     ''' <summary>
     ''' For CDSL and NSDL the role is the same. For any other depository this returns Nothing.
     ''' </summary>
-    Public Function GetOperationRole() As TORVEDOR.CCMRole Implements TORVEDOR.IOperationRole.GetOperationRole
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         Dim loRole As CCMRole = Nothing
         If CurrentDp.Equals(CCMDPBase.Depository.CDSL) Then
             loRole = New CCMRole("COURIERMST", "Courier Master", "DefineCourierMaster", Me)

@@ -486,4 +486,33 @@ Partial Class FrmCDSLGeneralAccount
         Me.PerformLayout()
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Public WithEvents LayCtrlGenAcct As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayCtrlRootGrp As DevExpress.XtraLayout.LayoutControlGroup = Nothing
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup = Nothing
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem = Nothing
+    Private WithEvents imageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents ctxtAccountName As DevExpress.XtraEditors.TextEdit = Nothing
+    Friend WithEvents ctxtAccountCode As DevExpress.XtraEditors.TextEdit = Nothing
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem = Nothing
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem = Nothing
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup = Nothing
+    Friend WithEvents SimpleLabelItem1 As DevExpress.XtraLayout.SimpleLabelItem = Nothing
+    Friend WithEvents SimpleLabelItem2 As DevExpress.XtraLayout.SimpleLabelItem = Nothing
+    Friend WithEvents SimpleLabelItem3 As DevExpress.XtraLayout.SimpleLabelItem = Nothing
+    Public WithEvents chkCboEditFirmNo As DevExpress.XtraEditors.CheckedComboBoxEdit = Nothing
+    Public WithEvents grconDPDetails As DevExpress.XtraGrid.GridControl = Nothing
+    Friend WithEvents ColSelect As DevExpress.XtraGrid.Columns.GridColumn = Nothing
+    Friend WithEvents ColDPCode As DevExpress.XtraGrid.Columns.GridColumn = Nothing
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn = Nothing
+    Friend WithEvents ColFirmNo As DevExpress.XtraGrid.Columns.GridColumn = Nothing
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem = Nothing
+    Public WithEvents grConFirmDetails As DevExpress.XtraGrid.GridControl = Nothing
+    Public WithEvents grVwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView = Nothing
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView = Nothing
+    Friend WithEvents SimpleLabelItem4 As DevExpress.XtraLayout.SimpleLabelItem = Nothing
+    Friend WithEvents leGroupCode As DevExpress.XtraEditors.LookUpEdit = Nothing
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem = Nothing
+    Public WithEvents RepChkSelect As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit = Nothing
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem = Nothing
 End Class

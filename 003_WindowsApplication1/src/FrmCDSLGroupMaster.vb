@@ -6,7 +6,7 @@ Imports TORVEDOR
 Public Class FrmCDSLGroupMaster
     Inherits FrmCDSLBase
     Implements IZensatroOperation
-    Implements IDpForm
+    Implements IChangeDepository
     Implements IOperationRole
     Dim moCdslmasterdtls As New clsCDSLMasterdetails
     Dim moLoc As LocationTrio = Nothing
@@ -466,7 +466,7 @@ Public Class FrmCDSLGroupMaster
 
 #Region "IDP"
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
-    Public Sub AssignRequiredDp() Implements IDpForm.AssignRequiredDp
+    Public Sub AssignRequiredDp() Implements IChangeDepository.AssignRequiredDp
         DpShown = New CCMDPBase.DpDetail(CCMDPBase.Depository.CDSL, Me, "Group Master")
         DpShown = New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL, GetType(FrmNSDLGroupMaster), "Group Master")
     End Sub
@@ -475,7 +475,7 @@ Public Class FrmCDSLGroupMaster
 
 #Region "IDep"
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
-    Public Sub ChangeCurrentDp() Implements IDpForm.ChangeCurrentDp
+    Public Sub ChangeCurrentDp() Implements IChangeDepository.ChangeCurrentDp
         SetupReq()
     End Sub
 #Enable Warning BC42105 ' Function doesn't return a value on all code paths
@@ -484,7 +484,7 @@ Public Class FrmCDSLGroupMaster
 
 #Region "IOperationRole"
     Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
-        Return New CCMRole("Master", "Group Master", , Me)
+        Return New CCMRole("Master", "Group Master", "", Me)
     End Function
 #End Region
 

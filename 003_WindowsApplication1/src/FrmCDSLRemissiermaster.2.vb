@@ -16,7 +16,7 @@ Public Class FrmCDSLRemissierMaster
     ''' <summary>
     ''' The given DP is assigned before OnInitialise builds the helper and fills the lists.
     ''' </summary>
-    Public Sub New(ByVal pCurrentDp As DpDetail)
+    Public Sub New(ByVal pCurrentDp As CCMDPBase.DpDetail)
         ' This call is required by the designer. 
         InitializeComponent()
         AssignCurrentDp(pCurrentDp)
@@ -371,8 +371,8 @@ Public Class FrmCDSLRemissierMaster
     End Sub
 
     Public Sub AssignRequiredDp() Implements IChangeDepository.AssignRequiredDp
-        DpShown = New DpDetail(Depository.CDSL, Me)
-        DpShown = New DpDetail(Depository.NSDL, GetType(FrmNSDLRemissierMaster))
+        DpShown = New CCMDPBase.DpDetail(Depository.CDSL, Me)
+        DpShown = New CCMDPBase.DpDetail(Depository.NSDL, GetType(FrmNSDLRemissierMaster))
     End Sub
 
     ''' <summary>

@@ -448,4 +448,28 @@ Partial Class FrmCDSLSMSMessageDetails
         Me.PerformLayout()
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents LDBarManager As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents grConMessageDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwMessageDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents MeMessage As DevExpress.XtraEditors.MemoExEdit
+    Friend WithEvents cTxtSMSCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cTxtDescription As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ImageCollection As DevExpress.Utils.ImageCollection
+    Friend WithEvents dnFillDisplay As DevExpress.XtraEditors.DataNavigator
+    Friend WithEvents ChkSaveInNSDL As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
 End Class

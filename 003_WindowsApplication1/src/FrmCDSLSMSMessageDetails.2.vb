@@ -100,7 +100,7 @@ Public Class FrmCDSLSMSMessageDetails
         End If
     End Sub
 
-    Private Function GetCenterLocation(ctrl As Control) As Point
+    Private Function GetCenterLocation(ctrl As System.Windows.Forms.Control) As Point
         Dim nLeft As Double = 0
         Dim nTop As Double = 0
         ' For example, a 581×310 control gives a left of 80.5 and a top of 44. A control narrower

@@ -396,7 +396,7 @@ Public Class FrmCDSLSmsProvider
     Private Sub frmExit() Implements IZensatroOperation.frmExit
 
     End Sub
-    Function GetOperationRole() As CCMService.CCMRole Implements IOperationRole.GetOperationRole
+    Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         Return New CCMService.CCMRole("cdslSmsProviderAdd", "cdslSmsProviderEdit", "cdslSmsProviderDel", Me)
     End Function
 

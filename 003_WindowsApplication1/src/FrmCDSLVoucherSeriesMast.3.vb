@@ -11,7 +11,6 @@ Imports DevExpress.Utils
 Partial Public Class FrmCDSLVoucherSeriesMast
     Inherits FrmCDSLBase
     Implements IZensatroOperation
-    Implements IShowDataNavigation
     Implements IOperationRole
 
     Public Sub DisplayRecord(Optional ByVal Lnstr As Int32 = 0, Optional ByVal pFirmNo As String = Nothing)

@@ -5,7 +5,7 @@ Imports System.Windows.Forms.Control
 
 Partial Public Class FrmCDSLVoucherSeriesMast
     Inherits FrmCDSLBase
-    Implements IZensatroOperation, IDPAssignment, IOperationRole
+    Implements IZensatroOperation, IChangeDepository, IOperationRole
 
     Dim moClsCDSLMasterdetails As clsCDSLMasterdetails
 
@@ -429,11 +429,11 @@ Partial Public Class FrmCDSLVoucherSeriesMast
     Private Sub FrmCDSLVoucherSeriesMast_exit() Implements IZensatroOperation.frmExit
     End Sub
 
-    Public Sub AssignRequiredDp() Implements IDPAssignment.AssignRequiredDp
+    Public Sub AssignRequiredDp() Implements IChangeDepository.AssignRequiredDp
         DpShown = New CCMDPBase.DpDetail(CCMDPBase.Depository.CDSL, Me, "F_FRMMSTSCHEME_VIEW")
         DpShown = New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL, Me, "F_FRMMSTSCHEME_VIEWDP")
     End Sub
-    Public Sub ChangeCurrentDp() Implements IDPAssignment.ChangeCurrentDp
+    Public Sub ChangeCurrentDp() Implements IChangeDepository.ChangeCurrentDp
         CurrentDpChanged()
     End Sub
     Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole

@@ -1,7 +1,7 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmCDSLVoucherSeriesMast
     Inherits WindowsApplication1.FrmCDSLBase
-    Implements IZensatroOperation, CCMCommon.IMasterForm, IOperationRole
+    Implements IZensatroOperation, IOperationRole
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

@@ -789,4 +789,51 @@ Partial Class FrmLDCourierMaster
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents LayCtrlCourier As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents laygrpRoot As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtState As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ntxtPincode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAdd3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAdd2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAdd1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblCode As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents lblName As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents ctxtCountry As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents laygrpCourIntroAnalyst As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents colSelect As DevExpress.XtraGrid.Columns.GridColumn
+    Public WithEvents RepChkSelect As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents colFirmCode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCFIRMNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colGrpCode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblFirm As DevExpress.XtraLayout.SimpleLabelItem
+    Private WithEvents imageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents TabbedControlGroup1 As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents laygrpAddress As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lbladdress As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents lblcity As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents lblstate As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents layitemState As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblCountry As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents layitemCountry As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents layitemCity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblPincode As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleSeparator1 As DevExpress.XtraLayout.SimpleSeparator
+    Public WithEvents chkCboEditFirmNo As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Public WithEvents grconFirmDetails As DevExpress.XtraGrid.GridControl
+    Public WithEvents grVwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView
 End Class

@@ -138,7 +138,7 @@ Public Class FrmLDCourierMaster
         AssignForCodeExists()
         LayCtrlCourier.StyleController = StyleController
         SetGridFeatures(grVwFirmDetails)
-        FillFirmDetails(Nothing)
+        FillFirmDetails(Nothing, Nothing)
         ControlInfo.AssignControlInfo(Of LDCourOrIntroOrAnalyst.ControlInfo_Courier)(Me)
     End Sub
 
@@ -190,7 +190,7 @@ Public Class FrmLDCourierMaster
         ' The same stored procedure serves both save and delete. Which action it takes comes only
         ' from mCucat, sent as icuact. Each entry is "name¥direction¥type¥value", and the output
         ' slot oresult carries no value.
-        obj = LD_ExecProcedure("Zensatro.sp_Ldcouriermast", oArrayList, gcUserId, gcUserPass, gcDataString(0))
+        obj = LD_ExecProcedure("Zensatro.sp_Ldcouriermast", oArrayList, gcUserId, gcUserPass, gcDataString(0), 1)
 
         ' A result starting with "99" counts as success, and the text after the first "~" becomes
         ' the caller's message. Any other result shows a message box here and returns False.

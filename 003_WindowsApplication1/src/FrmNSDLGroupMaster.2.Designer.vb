@@ -494,4 +494,35 @@ Partial Class FrmNSDLGroupMaster
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents LayCtrlSubFamily As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayCtrlRootGrp As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents imageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents ctxtGroupName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtGroupCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents SimpleLabelItem1 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem2 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem3 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Public WithEvents chkCboEditFirmNo As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Public WithEvents grconDPDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents ColSelect As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ColDPCode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ColFirmNo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Public WithEvents grConFirmDetails As DevExpress.XtraGrid.GridControl
+    Public WithEvents grVwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents repselect As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents RepChkSelect As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents ctxtRemarks As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem7 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents EmptySpaceItem4 As DevExpress.XtraLayout.EmptySpaceItem
 End Class

@@ -579,9 +579,9 @@ Public Class FrmNSDLRegionMaster
     End Sub
 
     '& Operation Role to Attach Form with Common Role Form
-    Public Function GetOperationRole() As CCMService.Entity.CCMRole Implements IOperationRole.GetOperationRole
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         ' The add, edit and delete role keys that control which operations this form allows.
-        Return New CCMService.Entity.CCMRole("nsdlRegionMasterAdd", "nsdlRegionMasterEdit", "nsdlRegionMasterDel", Me)
+        Return New CCMRole("nsdlRegionMasterAdd", "nsdlRegionMasterEdit", "nsdlRegionMasterDel", Me)
     End Function
 
 

@@ -27,7 +27,7 @@ Public Class FrmNSDLRemissierMaster
         'Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Public Sub New(ByVal pCurrentDp As DpDetail)
+    Public Sub New(ByVal pCurrentDp As CCMDPBase.DpDetail)
         'This call is required by the Windows Form Designer.
         InitializeComponent()
         AssignCurrentDp(pCurrentDp)
@@ -292,8 +292,8 @@ Public Class FrmNSDLRemissierMaster
     End Sub
 
     Public Sub AssignRequiredDp() Implements IChangeDepository.AssignRequiredDp
-        DpShown = New DpDetail(Depository.CDSL, GetType(FrmCDSLRemissierMaster))
-        DpShown = New DpDetail(Depository.NSDL, Me)
+        DpShown = New CCMDPBase.DpDetail(Depository.CDSL, GetType(FrmCDSLRemissierMaster))
+        DpShown = New CCMDPBase.DpDetail(Depository.NSDL, Me)
     End Sub
 
     ''' <summary>

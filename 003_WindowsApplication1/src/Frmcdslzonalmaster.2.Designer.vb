@@ -709,4 +709,50 @@ Partial Class FrmCDSLZonalmaster
 
     End Sub
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents LayCtrlZonal As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents LayCtrlRootGrp As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents imageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents ctxtZonalName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtZonalCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ntxtPinCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAdd3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtState As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtCity As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAdd2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtAdd1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TabbedControlGroup1 As DevExpress.XtraLayout.TabbedControlGroup
+    Friend WithEvents LayoutControlGroup3 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents layitemCity As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents layitemState As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem1 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem2 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem3 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem5 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem8 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem9 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem11 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem3 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents SimpleSeparator1 As DevExpress.XtraLayout.SimpleSeparator
+    Public WithEvents chkCboEditFirmNo As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
+    Public WithEvents grconDPDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Public WithEvents grConFirmDetails As DevExpress.XtraGrid.GridControl
+    Public WithEvents grVwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents EmptySpaceItem4 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents RepChkSelect As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents EmptySpaceItem5 As DevExpress.XtraLayout.EmptySpaceItem
 End Class

@@ -519,4 +519,32 @@ Partial Class frmCDSLPromotersDefMasters
 
     End Sub
     Public WithEvents RepoLeGridISIN As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents cTxtClientName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GrConISINDetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GrVwISINDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents cTxtClientCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlGroup2 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
+    Public WithEvents grconFirmDetails As DevExpress.XtraGrid.GridControl
+    Public WithEvents grVwFirmDetails As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepoLeISIN As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepChkSelect As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Public WithEvents chkCboEditFirmNo As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents RepoLeGrISINCOde As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents RepositoryItemGridLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemSearchLookUpEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemSearchLookUpEdit
+    Friend WithEvents RepositoryItemSearchLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Public WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
 End Class

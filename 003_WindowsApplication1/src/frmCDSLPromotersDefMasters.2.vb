@@ -424,7 +424,7 @@ Public Class frmCDSLPromotersDefMasters
         ' depository.
         Me.OnInitialize()
     End Sub
-    Public Function GetOperationRole() As CCMService.Authentication.CCMRole Implements IOperationRole.GetOperationRole
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         ' Role names differ by depository. Any other depository gets Nothing.
         If Me.CurrentDp = CCMDPBase.Depository.CDSL Then
             Return New CCMRole("CDSLPromotersDefMastAdd", "CDSLPromotersDefMastEdit", "CDSLPromotersDefMastDel", Me)

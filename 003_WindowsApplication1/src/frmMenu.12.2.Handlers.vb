@@ -33,34 +33,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnuCDSLSubFamily_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLSubFamily.ItemClick
-        Call MainformDisplay()
-        FrmCDSLSubFamily.MdiParent = Me
-        FrmCDSLSubFamily.Show()
-        mnuCDSLSubFamily.Enabled = False
-    End Sub
-
-    Private Sub mnucdslzonal_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucdslzonal.ItemClick
-        Call MainformDisplay()
-        FrmCDSLZonalmaster.MdiParent = Me
-        FrmCDSLZonalmaster.Show()
-        mnucdslzonal.Enabled = False
-    End Sub
-
-    Private Sub mnucdslregion_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucdslregion.ItemClick
-        Call MainformDisplay()
-        FrmCDSLRegionMaster.MdiParent = Me
-        FrmCDSLRegionMaster.Show()
-        mnucdslregion.Enabled = False
-    End Sub
-
-    Private Sub mnuCDSLRemissier_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLRemissier.ItemClick
-        Call MainformDisplay()
-        FrmCDSLRemissierMaster.MdiParent = Me
-        FrmCDSLRemissierMaster.Show()
-        mnuCDSLRemissier.Enabled = False
-    End Sub
-
     Private Sub mnukraexportindotexformat_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnukraexportindotexformat.ItemClick
         Try
             Select Case gCompanyinfo(16)
@@ -84,72 +56,6 @@ Partial Public Class frmMenu
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
-    End Sub
-
-    Private Sub mnuCDSLCourierMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLCourierMaster.ItemClick
-        Call MainformDisplay()
-        ' Each click creates a new form, so disabling the item is what keeps it to one window. The
-        ' same form class serves CDSL and NSDL, and the depository comes from DpDetail.
-        Dim frm As New FrmCDSLCourierMaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.CDSL))
-        frm.MdiParent = Me
-        frm.Show()
-        mnuCDSLCourierMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuCDSLSMSMessageDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLSMSMessageDetails.ItemClick
-        Call MainformDisplay()
-        FrmCDSLSMSMessageDetails.MdiParent = Me
-        FrmCDSLSMSMessageDetails.Show()
-        mnuCDSLSMSMessageDetails.Enabled = False
-    End Sub
-
-    Private Sub mnuCDSLGeneralAccount_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLGeneralAccount.ItemClick
-        Call MainformDisplay()
-        Dim frm As New FrmCDSLGeneralAccount(New CCMDPBase.DpDetail(CCMDPBase.Depository.CDSL))
-        frm.MdiParent = Me
-        frm.Show()
-        mnuCDSLGeneralAccount.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLSMSMessageDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLSMSMessageDetails.ItemClick
-        Call MainformDisplay()
-        FrmNSDLSMSMessageDetails.MdiParent = Me
-        FrmNSDLSMSMessageDetails.Show()
-        mnuNSDLSMSMessageDetails.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLRemissier_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLRemissier.ItemClick
-        Call MainformDisplay()
-        Dim frm As New FrmNSDLRemissierMaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL))
-        frm.MdiParent = Me
-        frm.Show()
-        mnuCDSLGeneralAccount.Enabled = False
-        mnuNSDLRemissier.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLRegionMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLRegionMaster.ItemClick
-        Call MainformDisplay()
-        FrmNSDLRegionMaster.MdiParent = Me
-        FrmNSDLRegionMaster.Show()
-        mnuNSDLRegionMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLGeneralAccount_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLGeneralAccount.ItemClick
-        Call MainformDisplay()
-        ' This is the CDSL general account form, opened here for NSDL through its DpDetail.
-        Dim frm As New FrmCDSLGeneralAccount(New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL))
-        frm.MdiParent = Me
-        frm.Show()
-        mnuNSDLGeneralAccount.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLCourierMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLCourierMaster.ItemClick
-        Call MainformDisplay()
-        ' This is the CDSL courier form, opened here for NSDL through its DpDetail.
-        Dim frm As New FrmCDSLCourierMaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL))
-        frm.MdiParent = Me
-        frm.Show()
-        mnuNSDLCourierMaster.Enabled = False
     End Sub
 
 End Class

@@ -1447,6 +1447,13 @@ Namespace DevExpress.XtraLayout
             Next
         End Sub
 
+        ''' <summary>Moves the focus to a layout item's control.</summary>
+        Public ReadOnly Property FocusHelper As New LayoutFocusHelper
+        Public Class LayoutFocusHelper
+            Public Sub FocusElement(item As BaseLayoutItem, showHidden As Boolean)
+                TryCast(item, LayoutControlItem)?.Control?.Focus()
+            End Sub
+        End Class
         Public Function GetItemByControl(c As Control) As LayoutControlItem
             Return Items.OfType(Of LayoutControlItem)().FirstOrDefault(Function(i) i.Control Is c)
         End Function

@@ -84,6 +84,7 @@ Namespace DevExpress.XtraEditors
             AddHandler c.DoubleClick, Sub(s, e) OnDoubleClick(e)
             AddHandler c.MouseDown, Sub(s, e) OnMouseDown(e)
             AddHandler c.MouseUp, Sub(s, e) OnMouseUp(e)
+            AddHandler c.MouseWheel, Sub(s, e) OnMouseWheel(e)
         End Sub
 
         Public Overridable Property EditValue As Object
@@ -115,6 +116,11 @@ Namespace DevExpress.XtraEditors
             OnEditValueChanged()
             Return True
         End Function
+
+        Protected Overrides Sub OnMouseWheel(e As MouseEventArgs)
+            MyBase.OnMouseWheel(e)
+            Item.RaiseMouseWheel(Me, e)
+        End Sub
 
         Protected Overridable Sub OnEditValueChanged()
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
@@ -485,6 +491,8 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function CreateProperties() As RepositoryItem
             Return New RepositoryItemMemoEdit
         End Function
+        ''' <summary>Its events can be handled as the editor's own (Handles editor.Properties.Event).</summary>
+        <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Content)>
         Public Shadows ReadOnly Property Properties As RepositoryItemMemoEdit
             Get
                 Return DirectCast(Item, RepositoryItemMemoEdit)
@@ -916,6 +924,8 @@ Namespace DevExpress.XtraEditors
             Return New RepositoryItemLookUpEdit
         End Function
 
+        ''' <summary>Its events can be handled as the editor's own (Handles editor.Properties.Event).</summary>
+        <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Content)>
         Public Shadows ReadOnly Property Properties As RepositoryItemLookUpEdit
             Get
                 Return DirectCast(Item, RepositoryItemLookUpEdit)

@@ -101,6 +101,8 @@ Namespace DevExpress.XtraEditors.Repository
             Return New MemoExEdit()
         End Function
         Public Property AcceptsReturn As Boolean = True
+        ''' <summary>The pictures its HTML text may name (none are drawn here).</summary>
+        Public Property HtmlImages As Object
     End Class
 End Namespace
 

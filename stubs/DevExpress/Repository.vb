@@ -167,6 +167,10 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Sub RaiseMouseHover(sender As Object, e As EventArgs)
             RaiseEvent MouseHover(sender, e)
         End Sub
+        Public Event MouseWheel As MouseEventHandler
+        Friend Sub RaiseMouseWheel(sender As Object, e As MouseEventArgs)
+            RaiseEvent MouseWheel(sender, e)
+        End Sub
     End Class
 
     Public Class RepositoryItemTextEdit

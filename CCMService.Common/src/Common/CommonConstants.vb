@@ -35,6 +35,9 @@ Namespace Common
         Public Const ERROR_CODE_KEY As String = "OV_ERROR_CODE|1|0|"
         ''' <summary>Its input: the order of date and time in the request's transaction id.</summary>
         Public Const DATE_TIME_ORDER As String = "IV_DATE_TIME_ORDER|0|0|YYYYMMDDHH24MISS"
+        ''' <summary>The separators the client's group master splits its answers by, under this class's name.</summary>
+        Public Const vbTab As String = Microsoft.VisualBasic.ControlChars.Tab
+        Public Const vbCrLf As String = Microsoft.VisualBasic.ControlChars.CrLf
     End Class
 
     ''' <summary>SQL of the service's NLDACMS update; the caller appends the request's key.</summary>
