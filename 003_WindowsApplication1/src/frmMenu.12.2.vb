@@ -270,7 +270,6 @@ Partial Public Class frmMenu
         Dim frm As New FrmNSDLRemissierMaster(New CCMDPBase.DpDetail(CCMDPBase.Depository.NSDL))
         frm.MdiParent = Me
         frm.Show()
-        mnuCDSLGeneralAccount.Enabled = False
         mnuNSDLRemissier.Enabled = False
     End Sub
 

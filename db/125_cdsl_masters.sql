@@ -1,0 +1,61 @@
+-- The CDSL and NSDL masters (group B-CDSL-NSDL-masters): the depository back offices' master tables that the
+-- screens read over @cmcdsllink (schema dpcdsl) and @cmnsdllink (schema dpnsdl), one copy in each schema, and
+-- the procedures their Save and Delete call (the iuact/icuact argument: I add, U change, D delete).
+DO $$
+DECLARE
+  s text;
+BEGIN
+  FOREACH s IN ARRAY ARRAY['dpcdsl', 'dpnsdl'] LOOP
+    EXECUTE format('CREATE TABLE %I.tblzomast (nfirmnumber numeric, czocode varchar(10), czoname varchar(60),
+      caddress1 varchar(60), caddress2 varchar(60), caddress3 varchar(60), ccity varchar(25), cstate varchar(25), cpin varchar(10))', s);
+    EXECUTE format('CREATE TABLE %I.tblromast (nfirmnumber numeric, czocode varchar(10), crocode varchar(10), croname varchar(60),
+      caddress1 varchar(60), caddress2 varchar(60), caddress3 varchar(60), ccity varchar(25), cstate varchar(25), cpin varchar(10))', s);
+    EXECUTE format('CREATE TABLE %I.tblbrmast (nfirmnumber numeric, crocode varchar(10), cbranchcode varchar(10), cbranchname varchar(60),
+      cbranchaddress1 varchar(60), cbranchaddress2 varchar(60), cbranchaddress3 varchar(60), cbranchcity varchar(40), cbranchstate varchar(40),
+      cbranchcountry varchar(40), cbranchzip varchar(10), cbranchphone1 varchar(20), cbranchfax varchar(20), cbranchemail varchar(60))', s);
+    EXECUTE format('CREATE TABLE %I.tblfamily (nfirmnumber numeric, cbranchcode varchar(10), cfamilycode varchar(10), cfamilyname varchar(60),
+      caddress1 varchar(60), caddress2 varchar(60), caddress3 varchar(60), ccity varchar(25), cstate varchar(25), ccountry varchar(25), cpin varchar(10))', s);
+    EXECUTE format('CREATE TABLE %I.tblremimast (nfirmnumber numeric, cbranchcode varchar(10), cremissiercode varchar(10), cremissiername varchar(60),
+      cremissieraddress1 varchar(60), cremissieraddress2 varchar(60), cremissieraddress3 varchar(60))', s);
+    EXECUTE format('CREATE TABLE %I.tblgroup (nfirmnumber numeric, cgroupcode varchar(10), cgroupname varchar(60), cremarks varchar(200))', s);
+    EXECUTE format('CREATE TABLE %I.tblaccountgroup (caccountgroupcode varchar(10), caccountgrouptype varchar(40))', s);
+    EXECUTE format('CREATE TABLE %I.tblgeneralacct (nfirmnumber numeric, caccountcode varchar(10), caccountname varchar(60),
+      cgroupcode varchar(10), cdpaccount varchar(20))', s);
+    EXECUTE format('CREATE TABLE %I.tbldebarredentity (nfirmnumber numeric, ncode numeric, caccountname varchar(100), cpannumber varchar(10),
+      caddress1 varchar(60), caddress2 varchar(60), caddress3 varchar(60), ccity varchar(25), npincode numeric, ctelephone1 varchar(20),
+      ctelephone2 varchar(20), dstartdate date, denddate date)', s);
+    EXECUTE format('CREATE TABLE %I.tblisin (cisincode varchar(12), cisinshortname varchar(60))', s);
+    EXECUTE format('CREATE TABLE %I.tblclientmaster (nfirmnumber numeric, cclientboid varchar(16), cclientname varchar(100))', s);
+    EXECUTE format('CREATE VIEW %I.tblclmast AS SELECT * FROM %I.tblclientmaster', s, s);
+    EXECUTE format('CREATE TABLE %I.tblpromoters (nfirmnumber numeric, cclientboid varchar(16), cisincode varchar(12))', s);
+    EXECUTE format('CREATE TABLE %I.tblnsdldpmaster (cdpid varchar(10), cdpname varchar(100), cdpaddress1 varchar(60), cdpaddress2 varchar(60),
+      cdpaddress3 varchar(60), cdpaddress4 varchar(60), cdpzipcode varchar(10), cdpphone varchar(20), cdpfax varchar(20))', s);
+    EXECUTE format('CREATE TABLE %I.tblcourier (cfirmnumber varchar(10), ccouriercode varchar(10), ccouriername varchar(60))', s);
+    EXECUTE format('CREATE TABLE %I.tblcourierdtl (ccouriercode varchar(10), ccourieraddress1 varchar(60), ccourieraddress2 varchar(60),
+      ccourieraddress3 varchar(60), ccouriercity varchar(25), ccourierstate varchar(25), ccouriercountry varchar(25), ccourierzip varchar(10),
+      ccourierphone1 varchar(20), ccourierphone2 varchar(20), ccourierfax varchar(20), ccourieremail varchar(60),
+      ccouriercontactpersonname varchar(60), ccouriercontactpersondesg varchar(40))', s);
+  END LOOP;
+END $$;
+-- CDSL keeps its rejection codes in tblrejectionmast, NSDL in tblrejreason.
+CREATE TABLE dpcdsl.tblrejectionmast (nrejectioncode numeric, crejectiondesc varchar(200));
+CREATE TABLE dpnsdl.tblrejreason (crejectioncode varchar(10), crejectionreason varchar(200));
+
+-- The SMS message screens' output types (the SMS type table of db/121 with their columns): the seeded messages
+-- are output types of their own numbers.
+ALTER TABLE zensatro.tblsmstype ADD COLUMN nsmsoutputtype varchar(10), ADD COLUMN csmsoutputdesc varchar(100);
+UPDATE zensatro.tblsmstype SET nsmsoutputtype = nsmstype::text, csmsoutputdesc = csmsdesc;
+
+-- The depositories' company table is this database's (tblcompany) without its region column: the back offices'
+-- company rows have none, and their region lists join tblcompany by firm and order by the region's code.
+DO $$
+DECLARE
+  s text;
+  cols text;
+BEGIN
+  SELECT string_agg(quote_ident(column_name), ', ' ORDER BY ordinal_position) INTO cols
+    FROM information_schema.columns WHERE table_schema = 'zensatro' AND table_name = 'tblcompany' AND column_name <> 'crocode';
+  FOREACH s IN ARRAY ARRAY['dpcdsl', 'dpnsdl'] LOOP
+    EXECUTE format('CREATE VIEW %I.tblcompany AS SELECT %s FROM zensatro.tblcompany', s, cols);
+  END LOOP;
+END $$;
