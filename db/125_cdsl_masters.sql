@@ -59,3 +59,71 @@ BEGIN
     EXECUTE format('CREATE VIEW %I.tblcompany AS SELECT %s FROM zensatro.tblcompany', s, cols);
   END LOOP;
 END $$;
+
+-- Zonal master (FrmCDSLZonalmaster): add ("I": the zone in each firm of the "~"-joined list), change ("U") or delete
+-- ("D") a zone of the depository's tblzomast. A refusal is Oracle's user error, which the screen shows.
+CREATE FUNCTION zensatro.save_dp_zone(s text, icfirmnumber varchar, iczocode varchar, iczoname varchar, icaddress1 varchar,
+  icaddress2 varchar, icaddress3 varchar, icstate varchar, iccity varchar, icpin varchar, iuact varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF iuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblzomast WHERE czocode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING iczocode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Zonal Code ' || iczocode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblzomast (nfirmnumber, czocode, czoname, caddress1, caddress2, caddress3, ccity, cstate, cpin)
+      SELECT f, $1, $2, $3, $4, $5, $6, $7, $8 FROM unnest($9) f', s)
+      USING iczocode, iczoname, icaddress1, icaddress2, icaddress3, iccity, icstate, icpin, firms;
+    RETURN '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblzomast SET czoname = $2, caddress1 = $3, caddress2 = $4, caddress3 = $5, ccity = $6, cstate = $7, cpin = $8
+      WHERE czocode = $1', s) USING iczocode, iczoname, icaddress1, icaddress2, icaddress3, iccity, icstate, icpin;
+    RETURN '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblromast WHERE czocode = $1', s) INTO n USING iczocode;
+    IF n > 0 THEN RETURN 'ORA-20001: Zonal Code ' || iczocode || ' has regions.'; END IF;
+    EXECUTE format('DELETE FROM %I.tblzomast WHERE czocode = $1', s) USING iczocode;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(iuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslzonalmast(OUT oresult varchar, IN icfirmnumber varchar, IN iczocode varchar, IN iczoname varchar,
+  IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN icstate varchar, IN iccity varchar, IN icpin varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_zone('dpcdsl', icfirmnumber, iczocode, iczoname, icaddress1, icaddress2, icaddress3, icstate, iccity, icpin, iuact);
+END $$;
+CREATE PROCEDURE zensatro.sp_ndslzonalmast(OUT oresult varchar, IN icfirmnumber varchar, IN iczocode varchar, IN iczoname varchar,
+  IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN icstate varchar, IN iccity varchar, IN icpin varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_zone('dpnsdl', icfirmnumber, iczocode, iczoname, icaddress1, icaddress2, icaddress3, icstate, iccity, icpin, iuact);
+END $$;
+
+-- Region master (FrmCDSLRegionMaster): a region of a zone in each firm of the list; a region with branches stays.
+CREATE PROCEDURE zensatro.sp_cdslregionmast(OUT oresult varchar, IN icfirmnumber varchar, IN iczocode varchar, IN icrocode varchar,
+  IN icroname varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+BEGIN
+  IF iuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpcdsl.tblromast WHERE crocode = icrocode AND nfirmnumber = ANY (firms)) THEN
+      oresult := 'ORA-20001: Region Code ' || icrocode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpcdsl.tblromast (nfirmnumber, czocode, crocode, croname, caddress1, caddress2, caddress3)
+      SELECT f, iczocode, icrocode, icroname, icaddress1, icaddress2, icaddress3 FROM unnest(firms) f;
+    oresult := '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    UPDATE dpcdsl.tblromast SET croname = icroname, caddress1 = icaddress1, caddress2 = icaddress2, caddress3 = icaddress3
+      WHERE crocode = icrocode;
+    oresult := '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    IF EXISTS (SELECT 1 FROM dpcdsl.tblbrmast WHERE crocode = icrocode) THEN
+      oresult := 'ORA-20001: Region Code ' || icrocode || ' has branches.'; RETURN;
+    END IF;
+    DELETE FROM dpcdsl.tblromast WHERE crocode = icrocode;
+    oresult := '99~Record Deleted Successfully';
+  END IF;
+END $$;

@@ -51,4 +51,78 @@ Partial Public Class CdslNsdlMastersTests
             button.Enabled = True
         End Try
     End Sub
+
+    ''' <summary>Clicks the screen's toolbar button of that name (its menu bar, mnuBarAutomate, as LD_ToolBar names each
+    ''' button by its caption) and answers what it shows as OtherMastersTests.Doing does.</summary>
+    Friend Shared Function Press(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
+        Dim bar = screen.GetType().GetProperty("mnuBarAutomate", Any).GetValue(screen)
+        Dim manager As DevExpress.XtraBars.BarManager = bar.GetType().GetProperty("brMainMenu", Any).GetValue(bar)
+        Dim item = manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = button)
+        Assert.True(item.Enabled, button & " is disabled")
+        Return OtherMastersTests.Doing(Sub() item.PerformClick(), answer, pick)
+    End Function
+
+    Private Shared Function Count(sql As String) As Long
+        Return CLng(OtherMastersTests.Rows(sql).Rows(0)(0))
+    End Function
+
+    Private Shared Function FirmDpId() As String
+        Return CStr(OtherMastersTests.Rows("select ndpid from dpcdsl.tblcompany where nfirmnumber = 1").Rows(0)(0))
+    End Function
+
+    ''' <summary>
+    ''' The CDSL zonal master adds a zone for the firm, finds it again with Browse, renames it; the region master adds a
+    ''' region of that zone and deletes it; then the zonal master deletes the zone.
+    ''' </summary>
+    <Fact>
+    Public Sub ZonalAndRegionMastersAddFindChangeAndDelete()
+        Dim zonal = OtherMastersTests.Opened("mnucdslzonal", "FrmCDSLZonalmaster")
+        Try
+            Dim screen = zonal.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Type(screen, "ctxtZonalCode", "ZW")
+            OtherMastersTests.Type(screen, "ctxtZonalName", "West Zone")
+            OtherMastersTests.Type(screen, "ctxtCity", "Mumbai")
+            OtherMastersTests.Type(screen, "ntxtPinCode", "400001")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpcdsl.tblzomast where czocode = 'ZW' and czoname = 'West Zone' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtZonalName", "")
+            Press(screen, "Browse", pick:=FirmDpId())
+            Assert.Equal("West Zone", OtherMastersTests.Member(screen, "ctxtZonalName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtZonalName", "Western Zone")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpcdsl.tblzomast where czocode = 'ZW' and czoname = 'Western Zone'"))
+        Finally
+            OtherMastersTests.Leave(zonal)
+        End Try
+
+        Dim region = OtherMastersTests.Opened("mnucdslregion", "FrmCDSLRegionMaster")
+        Try
+            Dim screen = region.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            screen.GetType().GetMethod("FillZonalCode", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing})
+            OtherMastersTests.Member(screen, "leZonalCode").EditValue = "ZW"
+            OtherMastersTests.Type(screen, "ctxtRegionCode", "RW1")
+            OtherMastersTests.Type(screen, "ctxtRegionName", "Mumbai Region")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpcdsl.tblromast where crocode = 'RW1' and czocode = 'ZW' and nfirmnumber = 1"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpcdsl.tblromast where crocode = 'RW1'"))
+        Finally
+            OtherMastersTests.Leave(region)
+        End Try
+
+        zonal = OtherMastersTests.Opened("mnucdslzonal", "FrmCDSLZonalmaster")
+        Try
+            Press(zonal.Screen, "Browse", pick:=FirmDpId())
+            Assert.Contains("Record Deleted Successfully", Press(zonal.Screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpcdsl.tblzomast where czocode = 'ZW'"))
+        Finally
+            OtherMastersTests.Leave(zonal)
+        End Try
+    End Sub
 End Class
