@@ -125,4 +125,29 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(zonal)
         End Try
     End Sub
+
+    ''' <summary>On a Branch login the zonal master saves and deletes a zone through the service's host.</summary>
+    <Fact>
+    Public Sub BranchLoginZonalMasterSavesAndDeletesThroughTheService()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnucdslzonal", "FrmCDSLZonalmaster", branch:=True)
+                Dim screen = opened.Screen
+                Press(screen, "Add")
+                OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+                OtherMastersTests.Type(screen, "ctxtZonalCode", "ZB")
+                OtherMastersTests.Type(screen, "ctxtZonalName", "Branch Zone")
+                OtherMastersTests.Type(screen, "ntxtPinCode", "400001")
+                Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+                Assert.Equal(1L, Count("select count(*) from dpcdsl.tblzomast where czocode = 'ZB' and czoname = 'Branch Zone'"))
+                Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+                Assert.Equal(0L, Count("select count(*) from dpcdsl.tblzomast where czocode = 'ZB'"))
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
 End Class
