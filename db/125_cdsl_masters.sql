@@ -127,3 +127,64 @@ BEGIN
     oresult := '99~Record Deleted Successfully';
   END IF;
 END $$;
+
+-- NSDL group master (FrmNSDLGroupMaster): a group in each firm of the list.
+CREATE PROCEDURE zensatro.sp_nsdlgroupmast(OUT oresult varchar, IN icfirmnumber varchar, IN icgroupcode varchar, IN icgroupname varchar,
+  IN icgroupremark varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+BEGIN
+  IF iuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpnsdl.tblgroup WHERE cgroupcode = icgroupcode AND nfirmnumber = ANY (firms)) THEN
+      oresult := 'ORA-20001: Group Code ' || icgroupcode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpnsdl.tblgroup (nfirmnumber, cgroupcode, cgroupname, cremarks) SELECT f, icgroupcode, icgroupname, icgroupremark FROM unnest(firms) f;
+    oresult := '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    UPDATE dpnsdl.tblgroup SET cgroupname = icgroupname, cremarks = icgroupremark WHERE cgroupcode = icgroupcode;
+    oresult := '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    DELETE FROM dpnsdl.tblgroup WHERE cgroupcode = icgroupcode;
+    oresult := '99~Record Deleted Successfully';
+  END IF;
+END $$;
+
+-- Rejection master (frmCDSLRejectionMaster): a rejection code with its reason, CDSL's in tblrejectionmast, NSDL's in
+-- tblrejreason (the firm number it passes is fixed; the codes are the depository's own).
+CREATE PROCEDURE zensatro.sp_cdslrejectmaster(OUT oresult varchar, IN imuact varchar, IN infirmnumber numeric, IN icrejectioncode varchar,
+  IN icrejectionreason varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF imuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpcdsl.tblrejectionmast WHERE nrejectioncode::text = icrejectioncode) THEN
+      oresult := 'ORA-20001: Rejection Code ' || icrejectioncode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpcdsl.tblrejectionmast (nrejectioncode, crejectiondesc) VALUES (icrejectioncode::numeric, icrejectionreason);
+    oresult := '99~Record Saved Successfully';
+  ELSIF imuact = 'U' THEN
+    UPDATE dpcdsl.tblrejectionmast SET crejectiondesc = icrejectionreason WHERE nrejectioncode::text = icrejectioncode;
+    oresult := '99~Record Updated Successfully';
+  ELSIF imuact = 'D' THEN
+    DELETE FROM dpcdsl.tblrejectionmast WHERE nrejectioncode::text = icrejectioncode;
+    oresult := '99~Record Deleted Successfully';
+  END IF;
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlrejectmaster(OUT oresult varchar, IN imuact varchar, IN infirmnumber numeric, IN icrejectioncode varchar,
+  IN icrejectionreason varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF imuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpnsdl.tblrejreason WHERE crejectioncode = icrejectioncode) THEN
+      oresult := 'ORA-20001: Rejection Code ' || icrejectioncode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpnsdl.tblrejreason (crejectioncode, crejectionreason) VALUES (icrejectioncode, icrejectionreason);
+    oresult := '99~Record Saved Successfully';
+  ELSIF imuact = 'U' THEN
+    UPDATE dpnsdl.tblrejreason SET crejectionreason = icrejectionreason WHERE crejectioncode = icrejectioncode;
+    oresult := '99~Record Updated Successfully';
+  ELSIF imuact = 'D' THEN
+    DELETE FROM dpnsdl.tblrejreason WHERE crejectioncode = icrejectioncode;
+    oresult := '99~Record Deleted Successfully';
+  END IF;
+END $$;

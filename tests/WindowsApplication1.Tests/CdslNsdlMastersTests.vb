@@ -150,4 +150,61 @@ Partial Public Class CdslNsdlMastersTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>The NSDL group master adds a group for the firm, finds it again with Browse, renames it and deletes it.</summary>
+    <Fact>
+    Public Sub NsdlGroupMasterAddsFindsChangesAndDeletesAGroup()
+        Dim opened = OtherMastersTests.Opened("mnuNSDLGroupMaster", "FrmNSDLGroupMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Type(screen, "ctxtGroupCode", "GN1")
+            OtherMastersTests.Type(screen, "ctxtGroupName", "Northern Group")
+            OtherMastersTests.Type(screen, "ctxtRemarks", "Delhi clients")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpnsdl.tblgroup where cgroupcode = 'GN1' and cgroupname = 'Northern Group' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtGroupName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select cdpid from dpnsdl.tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Northern Group", OtherMastersTests.Member(screen, "ctxtGroupName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtGroupName", "North Group")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpnsdl.tblgroup where cgroupcode = 'GN1' and cgroupname = 'North Group'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpnsdl.tblgroup where cgroupcode = 'GN1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The rejection master adds a code with its reason in the depository's table, finds it again with Browse,
+    ''' changes the reason and deletes it.</summary>
+    <Theory>
+    <InlineData("MnuCDSLRejectioMaster", "dpcdsl.tblrejectionmast", "nrejectioncode::text", "crejectiondesc")>
+    <InlineData("mnuNSDLRejectionMast", "dpnsdl.tblrejreason", "crejectioncode", "crejectionreason")>
+    Public Sub RejectionMasterAddsFindsChangesAndDeletesACode(item As String, table As String, code As String, reason As String)
+        Dim opened = OtherMastersTests.Opened(item, "frmCDSLRejectionMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Type(screen, "cTxtRejectionCode", "71")
+            OtherMastersTests.Type(screen, "MeReason", "Signature mismatch")
+            Press(screen, "Save")
+            Assert.Equal(1L, Count("select count(*) from " & table & " where " & code & " = '71' and " & reason & " = 'Signature mismatch'"))
+
+            OtherMastersTests.Type(screen, "MeReason", "")
+            Press(screen, "Browse", pick:="71")
+            Assert.Equal("Signature mismatch", OtherMastersTests.Member(screen, "MeReason").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "MeReason", "Signature differs")
+            Press(screen, "Save")
+            Assert.Equal(1L, Count("select count(*) from " & table & " where " & code & " = '71' and " & reason & " = 'Signature differs'"))
+            Press(screen, "Delete")
+            Assert.Equal(0L, Count("select count(*) from " & table & " where " & code & " = '71'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
