@@ -188,3 +188,51 @@ BEGIN
     oresult := '99~Record Deleted Successfully';
   END IF;
 END $$;
+
+-- Family master (FrmCDSLFamilymaster, CDSL and NSDL): a family of a branch in each firm of the list (its answer is "99"
+-- and the message, which the screen shows as it comes). Each back
+-- office has one branch of its own for the firm, which the family's branch look-up lists.
+INSERT INTO dpcdsl.tblbrmast (nfirmnumber, crocode, cbranchcode, cbranchname, cbranchcity) VALUES (1, 'R01', 'BRF', 'Fort Branch', 'Mumbai');
+INSERT INTO dpnsdl.tblbrmast (nfirmnumber, crocode, cbranchcode, cbranchname, cbranchcity) VALUES (1, 'R01', 'BRF', 'Fort Branch', 'Mumbai');
+CREATE FUNCTION zensatro.save_dp_family(s text, icuact varchar, icfirmnumber varchar, icfamilycode varchar, icfamilyname varchar,
+  icbranchcode varchar, icaddress1 varchar, icaddress2 varchar, icaddress3 varchar, iccountry varchar, icstate varchar, iccity varchar,
+  icpin varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF icuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblfamily WHERE cfamilycode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING icfamilycode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Family Code ' || icfamilycode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblfamily (nfirmnumber, cbranchcode, cfamilycode, cfamilyname, caddress1, caddress2, caddress3, ccity,
+      cstate, ccountry, cpin) SELECT f, $1, $2, $3, $4, $5, $6, $7, $8, $9, $10 FROM unnest($11) f', s)
+      USING icbranchcode, icfamilycode, icfamilyname, icaddress1, icaddress2, icaddress3, iccity, icstate, iccountry, icpin, firms;
+    RETURN '99Record Saved Successfully';
+  ELSIF icuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblfamily SET cfamilyname = $2, caddress1 = $3, caddress2 = $4, caddress3 = $5, ccity = $6, cstate = $7,
+      ccountry = $8, cpin = $9 WHERE cfamilycode = $1', s)
+      USING icfamilycode, icfamilyname, icaddress1, icaddress2, icaddress3, iccity, icstate, iccountry, icpin;
+    RETURN '99Record Updated Successfully';
+  ELSIF icuact = 'D' THEN
+    EXECUTE format('DELETE FROM %I.tblfamily WHERE cfamilycode = $1', s) USING icfamilycode;
+    RETURN '99Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(icuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslfamily(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icfamilycode varchar,
+  IN icfamilyname varchar, IN icbranchcode varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iccountry varchar,
+  IN icstate varchar, IN iccity varchar, IN icpin varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_family('dpcdsl', icuact, icfirmnumber, icfamilycode, icfamilyname, icbranchcode, icaddress1, icaddress2,
+    icaddress3, iccountry, icstate, iccity, icpin);
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlfamily(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icfamilycode varchar,
+  IN icfamilyname varchar, IN icbranchcode varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iccountry varchar,
+  IN icstate varchar, IN iccity varchar, IN icpin varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_family('dpnsdl', icuact, icfirmnumber, icfamilycode, icfamilyname, icbranchcode, icaddress1, icaddress2,
+    icaddress3, iccountry, icstate, iccity, icpin);
+END $$;

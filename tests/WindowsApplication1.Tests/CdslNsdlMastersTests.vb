@@ -207,4 +207,38 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>The family master (CDSL and NSDL) adds a family of the firm's branch, finds it again with Browse, renames
+    ''' it and deletes it, in the depository's own table.</summary>
+    <Theory>
+    <InlineData("mnuCDSLFamily", "dpcdsl", "ndpid")>
+    <InlineData("mnunsdlfamily", "dpnsdl", "cdpid")>
+    Public Sub FamilyMasterAddsFindsChangesAndDeletesAFamily(item As String, schema As String, dpId As String)
+        Dim opened = OtherMastersTests.Opened(item, "FrmCDSLFamilymaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            screen.GetType().GetMethod("FillBranchCode", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing})
+            OtherMastersTests.Member(screen, "leBranch").EditValue = "BRF"
+            OtherMastersTests.Type(screen, "ctxtFamilyCode", "FM1")
+            OtherMastersTests.Type(screen, "ctxtFamilyName", "Shah Family")
+            OtherMastersTests.Type(screen, "ctxtAdd1", "12 Marine Drive")
+            OtherMastersTests.Type(screen, "ntxtPinCode", "400020")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblfamily where cfamilycode = 'FM1' and cbranchcode = 'BRF' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtFamilyName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Shah Family", OtherMastersTests.Member(screen, "ctxtFamilyName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtFamilyName", "Shah Family Trust")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblfamily where cfamilycode = 'FM1' and cfamilyname = 'Shah Family Trust'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from " & schema & ".tblfamily where cfamilycode = 'FM1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
