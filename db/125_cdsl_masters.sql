@@ -236,3 +236,45 @@ BEGIN
   oresult := zensatro.save_dp_family('dpnsdl', icuact, icfirmnumber, icfamilycode, icfamilyname, icbranchcode, icaddress1, icaddress2,
     icaddress3, iccountry, icstate, iccity, icpin);
 END $$;
+
+-- Remissier masters (FrmCDSLRemissierMaster, FrmNSDLRemissierMaster): a remissier in each firm of the list, of a
+-- branch for CDSL.
+CREATE FUNCTION zensatro.save_dp_remissier(s text, icfirmnumber varchar, icbranchcode varchar, icremissiercode varchar,
+  icremissiername varchar, icremissieraddress1 varchar, icremissieraddress2 varchar, icremissieraddress3 varchar, iuact varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF iuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblremimast WHERE cremissiercode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING icremissiercode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Remissier Code ' || icremissiercode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblremimast (nfirmnumber, cbranchcode, cremissiercode, cremissiername, cremissieraddress1,
+      cremissieraddress2, cremissieraddress3) SELECT f, $1, $2, $3, $4, $5, $6 FROM unnest($7) f', s)
+      USING icbranchcode, icremissiercode, icremissiername, icremissieraddress1, icremissieraddress2, icremissieraddress3, firms;
+    RETURN '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblremimast SET cremissiername = $2, cremissieraddress1 = $3, cremissieraddress2 = $4, cremissieraddress3 = $5
+      WHERE cremissiercode = $1', s) USING icremissiercode, icremissiername, icremissieraddress1, icremissieraddress2, icremissieraddress3;
+    RETURN '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    EXECUTE format('DELETE FROM %I.tblremimast WHERE cremissiercode = $1', s) USING icremissiercode;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(iuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslremissiermast(OUT oresult varchar, IN icfirmnumber varchar, IN icbranchcode varchar,
+  IN icremissiercode varchar, IN icremissiername varchar, IN icremissieraddress1 varchar, IN icremissieraddress2 varchar,
+  IN icremissieraddress3 varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_remissier('dpcdsl', icfirmnumber, icbranchcode, icremissiercode, icremissiername, icremissieraddress1,
+    icremissieraddress2, icremissieraddress3, iuact);
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlremissiermast(OUT oresult varchar, IN icfirmnumber varchar, IN icremissiercode varchar,
+  IN icremissiername varchar, IN icremissieraddress1 varchar, IN icremissieraddress2 varchar, IN icremissieraddress3 varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_remissier('dpnsdl', icfirmnumber, NULL, icremissiercode, icremissiername, icremissieraddress1,
+    icremissieraddress2, icremissieraddress3, iuact);
+END $$;

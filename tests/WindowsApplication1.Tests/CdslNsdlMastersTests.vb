@@ -241,4 +241,39 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>The CDSL remissier master (of the firm's branch) and the NSDL one add a remissier, find it again with
+    ''' Browse, rename it and delete it, in the depository's own table.</summary>
+    <Theory>
+    <InlineData("mnuCDSLRemissier", "FrmCDSLRemissierMaster", "dpcdsl", "ndpid")>
+    <InlineData("mnuNSDLRemissier", "FrmNSDLRemissierMaster", "dpnsdl", "cdpid")>
+    Public Sub RemissierMasterAddsFindsChangesAndDeletesARemissier(item As String, screenName As String, schema As String, dpId As String)
+        Dim opened = OtherMastersTests.Opened(item, screenName)
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            If schema = "dpcdsl" Then
+                OtherMastersTests.Type(screen, "ctxtBranchCode", "BRF")
+                OtherMastersTests.Type(screen, "ctxtBranchName", "Fort Branch")
+            End If
+            OtherMastersTests.Type(screen, "ctxtRemissierCode", "RM1")
+            OtherMastersTests.Type(screen, "ctxtRemissierName", "Mehta Broking")
+            OtherMastersTests.Type(screen, "ctxtAdd1", "4 Hamam Street")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblremimast where cremissiercode = 'RM1' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtRemissierName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Mehta Broking", OtherMastersTests.Member(screen, "ctxtRemissierName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtRemissierName", "Mehta Share Broking")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblremimast where cremissiercode = 'RM1' and cremissiername = 'Mehta Share Broking'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from " & schema & ".tblremimast where cremissiercode = 'RM1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
