@@ -278,3 +278,30 @@ BEGIN
   oresult := zensatro.save_dp_remissier('dpnsdl', icfirmnumber, NULL, icremissiercode, icremissiername, icremissieraddress1,
     icremissieraddress2, icremissieraddress3, iuact);
 END $$;
+
+-- NSDL region master (FrmNSDLRegionMaster): a region of a zone in each firm of the list (its answer is "99" and the
+-- message). The NSDL back office has a zone of its own for the firm, which the region's zone look-up lists.
+INSERT INTO dpnsdl.tblzomast (nfirmnumber, czocode, czoname, ccity) VALUES (1, 'ZN', 'North Zone', 'Delhi');
+CREATE PROCEDURE zensatro.sp_nsdlregionmaster(OUT oresult varchar, IN iuact varchar, IN icfirmnumber varchar, IN icrocode varchar,
+  IN icroname varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN icstate varchar, IN iccity varchar,
+  IN icpin varchar, IN iczocode varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+BEGIN
+  IF iuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpnsdl.tblromast WHERE crocode = icrocode AND nfirmnumber = ANY (firms)) THEN
+      oresult := 'ORA-20001: Region Code ' || icrocode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpnsdl.tblromast (nfirmnumber, czocode, crocode, croname, caddress1, caddress2, caddress3, ccity, cstate, cpin)
+      SELECT f, iczocode, icrocode, icroname, icaddress1, icaddress2, icaddress3, iccity, icstate, icpin FROM unnest(firms) f;
+    oresult := '99Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    UPDATE dpnsdl.tblromast SET croname = icroname, caddress1 = icaddress1, caddress2 = icaddress2, caddress3 = icaddress3, ccity = iccity,
+      cstate = icstate, cpin = icpin WHERE crocode = icrocode;
+    oresult := '99Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    DELETE FROM dpnsdl.tblromast WHERE crocode = icrocode;
+    oresult := '99Record Deleted Successfully';
+  END IF;
+END $$;

@@ -276,4 +276,36 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>The NSDL region master adds a region of the firm's zone, finds it again with Browse, renames it and deletes
+    ''' it.</summary>
+    <Fact>
+    Public Sub NsdlRegionMasterAddsFindsChangesAndDeletesARegion()
+        Dim opened = OtherMastersTests.Opened("mnuNSDLRegionMaster", "FrmNSDLRegionMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            screen.GetType().GetMethod("FillZonalCode", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing})
+            OtherMastersTests.Member(screen, "leZonalCode").EditValue = "ZN"
+            OtherMastersTests.Type(screen, "ctxtRegionCode", "RN1")
+            OtherMastersTests.Type(screen, "ctxtRegionName", "Delhi Region")
+            OtherMastersTests.Type(screen, "ctxtCity", "Delhi")
+            OtherMastersTests.Type(screen, "ntxtPinCode", "110001")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpnsdl.tblromast where crocode = 'RN1' and czocode = 'ZN' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtRegionName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select cdpid from dpnsdl.tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Delhi Region", OtherMastersTests.Member(screen, "ctxtRegionName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtRegionName", "New Delhi Region")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpnsdl.tblromast where crocode = 'RN1' and croname = 'New Delhi Region'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpnsdl.tblromast where crocode = 'RN1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
