@@ -20,7 +20,7 @@ BEGIN
     EXECUTE format('CREATE TABLE %I.tblgroup (nfirmnumber numeric, cgroupcode varchar(10), cgroupname varchar(60), cremarks varchar(200))', s);
     EXECUTE format('CREATE TABLE %I.tblaccountgroup (caccountgroupcode varchar(10), caccountgrouptype varchar(40))', s);
     EXECUTE format('CREATE TABLE %I.tblgeneralacct (nfirmnumber numeric, caccountcode varchar(10), caccountname varchar(60),
-      cgroupcode varchar(10), cdpaccount varchar(20))', s);
+      cgroupcode varchar(10), cbranchcode varchar(10), cdpaccount varchar(20))', s);
     EXECUTE format('CREATE TABLE %I.tbldebarredentity (nfirmnumber numeric, ncode numeric, caccountname varchar(100), cpannumber varchar(10),
       caddress1 varchar(60), caddress2 varchar(60), caddress3 varchar(60), ccity varchar(25), npincode numeric, ctelephone1 varchar(20),
       ctelephone2 varchar(20), dstartdate date, denddate date)', s);
@@ -304,4 +304,43 @@ BEGIN
     DELETE FROM dpnsdl.tblromast WHERE crocode = icrocode;
     oresult := '99Record Deleted Successfully';
   END IF;
+END $$;
+
+-- General account master (FrmCDSLGeneralAccount, CDSL and NSDL): an account of an account group in each firm of the
+-- list, kept as no DP account ("N"), which the navigator lists. Each back office has the account groups it offers.
+INSERT INTO dpcdsl.tblaccountgroup (caccountgroupcode, caccountgrouptype) VALUES ('EXP', 'Expenses'), ('INC', 'Income');
+INSERT INTO dpnsdl.tblaccountgroup (caccountgroupcode, caccountgrouptype) VALUES ('EXP', 'Expenses'), ('INC', 'Income');
+CREATE FUNCTION zensatro.save_dp_generalacct(s text, icfirmnumber varchar, icacccode varchar, icaccname varchar, icgroupcode varchar,
+  icbranchcode varchar, iuact varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF iuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblgeneralacct WHERE caccountcode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING icacccode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Account Code ' || icacccode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblgeneralacct (nfirmnumber, caccountcode, caccountname, cgroupcode, cbranchcode, cdpaccount)
+      SELECT f, $1, $2, $3, $4, ''N'' FROM unnest($5) f', s) USING icacccode, icaccname, icgroupcode, icbranchcode, firms;
+    RETURN '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblgeneralacct SET caccountname = $2, cgroupcode = $3 WHERE caccountcode = $1', s) USING icacccode, icaccname, icgroupcode;
+    RETURN '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    EXECUTE format('DELETE FROM %I.tblgeneralacct WHERE caccountcode = $1', s) USING icacccode;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(iuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslgeneralaccmast(OUT oresult varchar, IN icfirmnumber varchar, IN icacccode varchar, IN icaccname varchar,
+  IN icgroupcode varchar, IN icbranchcode varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_generalacct('dpcdsl', icfirmnumber, icacccode, icaccname, icgroupcode, icbranchcode, iuact);
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlgeneralaccmast(OUT oresult varchar, IN icfirmnumber varchar, IN icacccode varchar, IN icaccname varchar,
+  IN icgroupcode varchar, IN icbranchcode varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_generalacct('dpnsdl', icfirmnumber, icacccode, icaccname, icgroupcode, icbranchcode, iuact);
 END $$;

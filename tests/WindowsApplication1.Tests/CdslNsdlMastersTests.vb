@@ -308,4 +308,35 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>The general account master (CDSL and NSDL) adds an account of an account group, finds it again with
+    ''' Browse, renames it and deletes it, in the depository's own table.</summary>
+    <Theory>
+    <InlineData("mnuCDSLGeneralAccount", "dpcdsl", "ndpid")>
+    <InlineData("mnuNSDLGeneralAccount", "dpnsdl", "cdpid")>
+    Public Sub GeneralAccountMasterAddsFindsChangesAndDeletesAnAccount(item As String, schema As String, dpId As String)
+        Dim opened = OtherMastersTests.Opened(item, "FrmCDSLGeneralAccount")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Type(screen, "ctxtAccountCode", "GA1")
+            OtherMastersTests.Type(screen, "ctxtAccountName", "Courier Charges")
+            OtherMastersTests.Member(screen, "leGroupCode").EditValue = "EXP"
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblgeneralacct where caccountcode = 'GA1' and cgroupcode = 'EXP' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtAccountName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Courier Charges", OtherMastersTests.Member(screen, "ctxtAccountName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtAccountName", "Courier and Postage")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblgeneralacct where caccountcode = 'GA1' and caccountname = 'Courier and Postage'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from " & schema & ".tblgeneralacct where caccountcode = 'GA1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
