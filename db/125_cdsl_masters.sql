@@ -344,3 +344,40 @@ LANGUAGE plpgsql AS $$
 BEGIN
   oresult := zensatro.save_dp_generalacct('dpnsdl', icfirmnumber, icacccode, icaccname, icgroupcode, icbranchcode, iuact);
 END $$;
+
+-- SMS provider master (FrmCDSLSmsProvider): a provider of the back office's SMS gateway list (db/121's tblsmsprovider,
+-- which each link's schema sees).
+CREATE FUNCTION zensatro.save_dp_smsprovider(insmsprovider numeric, icsmsproviderlink varchar, icsmsuseridcaption varchar,
+  icsmsuserid varchar, icsmsuserpwdcaption varchar, icsmsuserpwd varchar, icphonenocaption varchar, ictextcaption varchar,
+  icflashsmscaption varchar, icflashsms varchar, icmessagesender varchar, iuact varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF iuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.tblsmsprovider WHERE nsmsprovider = insmsprovider) THEN
+      RETURN 'ORA-20001: Sms Provider ' || insmsprovider || ' already exists.';
+    END IF;
+    INSERT INTO zensatro.tblsmsprovider (nsmsprovider, csmsproviderlink, csmsuseridcaption, csmsuserid, csmsuserpwdcaption, csmsuserpwd,
+      cphonenocaption, ctextcaption, cflashsmscaption, cflashsms, cmessagesender)
+      VALUES (insmsprovider, icsmsproviderlink, icsmsuseridcaption, icsmsuserid, icsmsuserpwdcaption, icsmsuserpwd, icphonenocaption,
+              ictextcaption, icflashsmscaption, icflashsms, icmessagesender);
+    RETURN '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    UPDATE zensatro.tblsmsprovider SET csmsproviderlink = icsmsproviderlink, csmsuseridcaption = icsmsuseridcaption, csmsuserid = icsmsuserid,
+      csmsuserpwdcaption = icsmsuserpwdcaption, csmsuserpwd = icsmsuserpwd, cphonenocaption = icphonenocaption, ctextcaption = ictextcaption,
+      cflashsmscaption = icflashsmscaption, cflashsms = icflashsms, cmessagesender = icmessagesender WHERE nsmsprovider = insmsprovider;
+    RETURN '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    DELETE FROM zensatro.tblsmsprovider WHERE nsmsprovider = insmsprovider;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(iuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslsmsprovider(OUT oresult varchar, IN icfirmnumber varchar, IN insmsprovider numeric,
+  IN icsmsproviderlink varchar, IN icsmsuseridcaption varchar, IN icsmsuserid varchar, IN icsmsuserpwdcaption varchar, IN icsmsuserpwd varchar,
+  IN icphonenocaption varchar, IN ictextcaption varchar, IN icflashsmscaption varchar, IN icflashsms varchar, IN icmessagesender varchar,
+  IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_smsprovider(insmsprovider, icsmsproviderlink, icsmsuseridcaption, icsmsuserid, icsmsuserpwdcaption, icsmsuserpwd,
+    icphonenocaption, ictextcaption, icflashsmscaption, icflashsms, icmessagesender, iuact);
+END $$;

@@ -20,14 +20,15 @@ Namespace Oracle.ManagedDataAccess.Client
             (New Regex("(?<![\w.])SYSDATE\b(?!\s*\()", RegexOptions.IgnoreCase), "oracle.sysdate()"),
             (New Regex("(?<![\w.])ROWNUM\s*>\s*0\b", RegexOptions.IgnoreCase), "1 = 1"),
             (New Regex("(?<![\w.$#])MINUS(?![\w$#])", RegexOptions.IgnoreCase), "EXCEPT"),
-            (New Regex("(?<=[\w$#""])@[A-Za-z_][\w$#]*"), ""),
+            (New Regex("(?<=[\w$#""])@\s*[A-Za-z_][\w$#]*"), ""),
             (New Regex("(?<![\w.$#:])(\d+(?:\.\d+)?)(?=(?![eE]\d)[A-Za-z_])"), "$1 ")}
         Private ReadOnly RownumLimit As New Regex("(?<![\w.])ROWNUM\s*(<=|<|=)\s*(\d+)", RegexOptions.IgnoreCase)
         Private ReadOnly Rownum As New Regex("(?<![\w.])ROWNUM\b", RegexOptions.IgnoreCase)
         ''' <summary>The database's links and the user (schema) each logs in as; OracleConnection reads them once.</summary>
         Friend Links As Dictionary(Of String, String)
-        ''' <summary>A name without its owner over a link: it is in the schema of the link's user.</summary>
-        Private ReadOnly LinkedName As New Regex("(?<![\w$#.""])([A-Za-z_][\w$#]*)@([A-Za-z_][\w$#]*)")
+        ''' <summary>A name without its owner over a link: it is in the schema of the link's user (Oracle reads a space after
+        ''' the @ too).</summary>
+        Private ReadOnly LinkedName As New Regex("(?<![\w$#.""])([A-Za-z_][\w$#]*)@\s*([A-Za-z_][\w$#]*)")
         Private ReadOnly ListAggStart As New Regex("(?<![\w.$#])LISTAGG\s*\(", RegexOptions.IgnoreCase)
         Private ReadOnly WithinGroup As New Regex("^\s*WITHIN\s+GROUP\s*(\()\s*ORDER\s+BY\b", RegexOptions.IgnoreCase)
         Private ReadOnly LevelTableStart As New Regex("(?<![\w.$#])TABLE\s*\(", RegexOptions.IgnoreCase)

@@ -339,4 +339,33 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>The CDSL SMS provider master adds a gateway, finds it again with Browse, changes its sender and deletes
+    ''' it.</summary>
+    <Fact>
+    Public Sub SmsProviderMasterAddsFindsChangesAndDeletesAProvider()
+        Dim opened = OtherMastersTests.Opened("mnuCDSLSmsProvider", "FrmCDSLSmsProvider")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            For Each f In {"ntxtProvider=77", "ctxtLink=http://127.0.0.1/sms", "ctxtSender=CCMDP", "ctxtUserIdCaption=user", "ctxtUserId=ccm",
+                           "ctxtPwdCaption=pass", "ctxtPwd=secret", "ctxtPhoneNoCaption=to", "ctxtMessageCaption=text", "ctxtFlashCaption=flash"}
+                OtherMastersTests.Type(screen, f.Split("="c)(0), f.Substring(f.IndexOf("="c) + 1))
+            Next
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from zensatro.tblsmsprovider where nsmsprovider = 77 and cmessagesender = 'CCMDP'"))
+
+            OtherMastersTests.Type(screen, "ctxtSender", "")
+            Dim browsed = Press(screen, "Browse", pick:="77")
+            Assert.True(OtherMastersTests.Member(screen, "ctxtSender").Text = "CCMDP", String.Join(" | ", browsed))
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtSender", "CCMDPS")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from zensatro.tblsmsprovider where nsmsprovider = 77 and cmessagesender = 'CCMDPS'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from zensatro.tblsmsprovider where nsmsprovider = 77"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
