@@ -381,3 +381,27 @@ BEGIN
   oresult := zensatro.save_dp_smsprovider(insmsprovider, icsmsproviderlink, icsmsuseridcaption, icsmsuserid, icsmsuserpwdcaption, icsmsuserpwd,
     icphonenocaption, ictextcaption, icflashsmscaption, icflashsms, icmessagesender, iuact);
 END $$;
+
+-- Depository master (FrmCDSLDepositoryMaster): a depository participant of the CDSL back office's DP list. The screen
+-- shows the answer after its two-letter status, which is this program's "99" (the data layer commits on it) or "01".
+CREATE PROCEDURE zensatro.sp_nsdldpmaster(OUT oresult varchar, IN iuact varchar, IN icdpid varchar, IN icdpname varchar,
+  IN icdpaddress1 varchar, IN icdpaddress2 varchar, IN icdpaddress3 varchar, IN icdpaddress4 varchar, IN icdpzipcode varchar,
+  IN icdpphone varchar, IN icdpfax varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF iuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpcdsl.tblnsdldpmaster WHERE cdpid = icdpid) THEN
+      oresult := '01DP Id ' || icdpid || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpcdsl.tblnsdldpmaster (cdpid, cdpname, cdpaddress1, cdpaddress2, cdpaddress3, cdpaddress4, cdpzipcode, cdpphone, cdpfax)
+      VALUES (icdpid, icdpname, icdpaddress1, icdpaddress2, icdpaddress3, icdpaddress4, icdpzipcode, icdpphone, icdpfax);
+    oresult := '99Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    UPDATE dpcdsl.tblnsdldpmaster SET cdpname = icdpname, cdpaddress1 = icdpaddress1, cdpaddress2 = icdpaddress2, cdpaddress3 = icdpaddress3,
+      cdpaddress4 = icdpaddress4, cdpzipcode = icdpzipcode, cdpphone = icdpphone, cdpfax = icdpfax WHERE cdpid = icdpid;
+    oresult := '99Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    DELETE FROM dpcdsl.tblnsdldpmaster WHERE cdpid = icdpid;
+    oresult := '99Record Deleted Successfully';
+  END IF;
+END $$;

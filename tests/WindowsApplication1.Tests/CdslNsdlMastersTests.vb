@@ -356,14 +356,42 @@ Partial Public Class CdslNsdlMastersTests
             Assert.Equal(1L, Count("select count(*) from zensatro.tblsmsprovider where nsmsprovider = 77 and cmessagesender = 'CCMDP'"))
 
             OtherMastersTests.Type(screen, "ctxtSender", "")
-            Dim browsed = Press(screen, "Browse", pick:="77")
-            Assert.True(OtherMastersTests.Member(screen, "ctxtSender").Text = "CCMDP", String.Join(" | ", browsed))
+            Press(screen, "Browse", pick:="77")
+            Assert.Equal("CCMDP", OtherMastersTests.Member(screen, "ctxtSender").Text)
             Press(screen, "Edit")
             OtherMastersTests.Type(screen, "ctxtSender", "CCMDPS")
             Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
             Assert.Equal(1L, Count("select count(*) from zensatro.tblsmsprovider where nsmsprovider = 77 and cmessagesender = 'CCMDPS'"))
             Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
             Assert.Equal(0L, Count("select count(*) from zensatro.tblsmsprovider where nsmsprovider = 77"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The depository master adds a participant, finds it again with Browse, renames it and deletes it.</summary>
+    <Fact>
+    Public Sub DepositoryMasterAddsFindsChangesAndDeletesAParticipant()
+        Dim opened = OtherMastersTests.Opened("mnuCDSLDepositoryMaster", "FrmCDSLDepositoryMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Type(screen, "cTxtDPID", "IN301234")
+            OtherMastersTests.Type(screen, "cTxtDPName", "Western Securities")
+            OtherMastersTests.Type(screen, "cTxtAddress1", "Nariman Point")
+            OtherMastersTests.Type(screen, "cTxtPinCode", "400021")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpcdsl.tblnsdldpmaster where cdpid = 'IN301234' and cdpname = 'Western Securities'"))
+
+            OtherMastersTests.Type(screen, "cTxtDPName", "")
+            Press(screen, "Browse", pick:="IN301234")
+            Assert.Equal("Western Securities", OtherMastersTests.Member(screen, "cTxtDPName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "cTxtDPName", "Western Securities Ltd")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpcdsl.tblnsdldpmaster where cdpid = 'IN301234' and cdpname = 'Western Securities Ltd'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpcdsl.tblnsdldpmaster where cdpid = 'IN301234'"))
         Finally
             OtherMastersTests.Leave(opened)
         End Try
