@@ -215,12 +215,12 @@ END $$;
 INSERT INTO zensatro.tblamlmaster VALUES ('1', 1, 2026, 100000, 1000000, 50000, 500000, 150000, 1500000, 10, 100, 10, 100);
 
 -- Opening Balance: the branches and the exchanges' segments its lookups list, the products its accounts carry and
--- the opening balance of each account, exchange and branch.
+-- the opening balance of each account, exchange and branch ("Debit " or "Credit": the screens compare the six letters).
 CREATE TABLE IF NOT EXISTS zensatro.branch (branchcode varchar(20), branchname varchar(100));
 INSERT INTO zensatro.branch VALUES ('HO', 'HEAD OFFICE');
 CREATE TABLE IF NOT EXISTS zensatro.tblopenbal (
     cfirmnumber varchar(10), caccountcode varchar(20), cexchcode char(10), cbranch varchar(20), nproductcode numeric,
-    nsubproductcode numeric, nopening numeric(18, 2), cdebitcredit varchar(10)
+    nsubproductcode numeric, nopening numeric(18, 2), cdebitcredit char(6)
 );
 
 -- Investor Group Master: each firm's investor groups, which the client master's LD page looks up (deleted 'No').
@@ -337,6 +337,10 @@ BEGIN
   END IF;
   oresult := '99Opening Balance Saved';
 END $$;
+-- Oracle's DECODE gives the type of its first result: the opening balance print's decode(cdebitcredit, 'Credit', ' ',
+-- nopening) is text, its balance written out (orafce's would read ' ' as a number).
+CREATE OR REPLACE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, otherwise numeric) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$ SELECT CASE WHEN expr = s1 THEN r1 ELSE otherwise::text END $$;
 
 -- The back office's file host (tblfirmbehaviour over the L&D link): the screens that send a file to the L&D side
 -- (CCMFileTransfer) put it there by FTP, on the FTP server of the import folder (db/121); the opening balance's

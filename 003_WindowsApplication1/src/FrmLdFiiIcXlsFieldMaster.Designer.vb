@@ -948,7 +948,7 @@ Partial Class FrmLdFiiIcXlsFieldMaster
         Me.colOrderSet.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.colOrderSet.AppearanceHeader.TextOptions.WordWrap = DevExpress.Utils.WordWrap.NoWrap
         Me.colOrderSet.Caption = "Order No"
-        Me.colOrderSet.FieldName = "Order"
+        Me.colOrderSet.FieldName = "OrderNo"
         Me.colOrderSet.Name = "colOrder"
         Me.colOrderSet.OptionsColumn.AllowEdit = False
         Me.colOrderSet.Visible = True
@@ -965,7 +965,7 @@ Partial Class FrmLdFiiIcXlsFieldMaster
         Me.colActive.AppearanceHeader.TextOptions.WordWrap = DevExpress.Utils.WordWrap.NoWrap
         Me.colActive.Caption = "Active"
         Me.colActive.ColumnEdit = Me.repchkEditHidden
-        Me.colActive.FieldName = "Active"
+        Me.colActive.FieldName = "ExcelColumn"
         Me.colActive.Name = "colActive"
         Me.colActive.Visible = True
         Me.colActive.VisibleIndex = 2
@@ -991,7 +991,7 @@ Partial Class FrmLdFiiIcXlsFieldMaster
         Me.colCaption.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.colCaption.AppearanceHeader.TextOptions.WordWrap = DevExpress.Utils.WordWrap.NoWrap
         Me.colCaption.Caption = "Caption Name"
-        Me.colCaption.FieldName = "Caption_Name"
+        Me.colCaption.FieldName = "Caption"
         Me.colCaption.Name = "colCaption_Name"
         Me.colCaption.Visible = True
         Me.colCaption.VisibleIndex = 3
@@ -1058,13 +1058,13 @@ Partial Class FrmLdFiiIcXlsFieldMaster
         'colRetriveField
         '
         Me.colRetriveField.Caption = "Retireve Matching Value From"
-        Me.colRetriveField.FieldName = "Retireve_Matching_Value_From"
+        Me.colRetriveField.FieldName = "RetrieveField"
         Me.colRetriveField.Name = "colRetiveField"
         '
         'colGroupField
         '
         Me.colGroupField.Caption = "Group Helper Field"
-        Me.colGroupField.FieldName = "IsGroup"
+        Me.colGroupField.FieldName = "GroupField"
         Me.colGroupField.Name = "colGroupField"
         '
         'reptxtCapt_Pre_Sufix

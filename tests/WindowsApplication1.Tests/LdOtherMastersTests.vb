@@ -38,7 +38,8 @@ Public Class LdOtherMastersTests
 
     ''' <summary>Runs the action, answering each message box it shows with the first of these buttons (by its text,
     ''' e.g. "Yes") that the box offers, else closing it, and the browse window by double-clicking the first row
-    ''' that holds one of these values; gives each window's caption and text (the export window's: its sheet's texts).</summary>
+    ''' that holds one of these values; gives each window's caption and text (the export window's: its sheet's texts; a
+    ''' preview's: its rows).</summary>
     Private Shared Function Answering(action As Action, ParamArray answers As String()) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
@@ -68,6 +69,9 @@ Public Class LdOtherMastersTests
                                    Dim all = AllControls(f).ToList()
                                    Dim text = f.GetType().GetField("msgbox_text", Hidden)
                                    shown.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
+                                   For Each g In all.OfType(Of DataGridView)()
+                                       shown.AddRange(g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value).Trim()))))
+                                   Next
                                    Dim button = all.OfType(Of Button).FirstOrDefault(Function(b) answers.Contains(b.Text.Replace("&", "")))
                                    If button IsNot Nothing Then button.PerformClick() Else f.Close()
                                Next
@@ -388,7 +392,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub AmlProfileMasterAddsBrowsesAndDeletesAFirmsProfile()
+    Public Sub AmlProfileMasterAddsBrowsesEditsExportsAndDeletesAFirmsProfile()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuAMLMasterProfile", Nothing)
@@ -411,6 +415,11 @@ Public Class LdOtherMastersTests
             Assert.True("1" = Member(screen, "cTxtAMCProfileCode").Text, String.Join(" | ", browsed))
             browsed = Toolbar(screen, "LDBarManager", "Browse", "5")
             Assert.True("5" = Member(screen, "cTxtAMCProfileCode").Text, String.Join(" | ", browsed))
+            Toolbar(screen, "LDBarManager", "Edit")
+            Member(screen, "cTxtDailyJobbing").Text = "2000"
+            saved = Toolbar(screen, "LDBarManager", "Save", "Yes", "OK")
+            Assert.True(2000 = CDec(Scalar("select max(ndailyjobbingturnover) from tblamlmaster where namlprofilecode = 5 and cfirmnumber = '1'")), String.Join(" | ", saved))
+            Assert.Contains("AML Profile Code", Toolbar(screen, "LDBarManager", "Excel"))
 
             saved = Toolbar(screen, "LDBarManager", "Delete", "Yes", "OK")
             Assert.True(0L = CLng(Scalar("select count(*) from tblamlmaster where namlprofilecode = 5")), String.Join(" | ", saved))
@@ -486,9 +495,9 @@ Public Class LdOtherMastersTests
     End Sub
 
     ''' <summary>The opening balance's Save writes the firm's balances (and, when debits and credits agree, its ledger
-    ''' files) and hands their names to Sp_OpeningBalMaster, which keeps the balances.</summary>
+    ''' files) and hands their names to Sp_OpeningBalMaster, which keeps the balances; its print previews them.</summary>
     <Fact>
-    Public Sub OpeningBalanceSavesAFirmsBalances()
+    Public Sub OpeningBalanceSavesAndPrintsAFirmsBalances()
         Dim menu = LoggedInMenu()
         Try
             ' The L&D share the screen copies its files to (the login reads it from the environment) is here the
@@ -508,6 +517,13 @@ Public Class LdOtherMastersTests
             Assert.True(2L = CLng(Scalar("select count(*) from tblopenbal where cfirmnumber = '1' and cexchcode = 'NSE' and cbranch = 'HO' and nopening = 1500")), String.Join(" | ", saved))
             Assert.Equal(1L, CLng(Scalar("select count(*) from ldbo.fledger where firmnumber = '1' and exchange = 'NSE' and crdr = 'D' and ndebit = 1500 and narration = 'TO OPENING BALANCE B/F'")))
             Assert.Contains(saved, Function(m) m.EndsWith("Opening Balance Saved"))
+            ' Its print lists each balance of the exchange and branch in the debit or the credit column.
+            CType(Member(screen, "BtnPrinter"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+            Dim print = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.GetType().Name = "FrmLDOpeningBalPrint")
+            Member(print, "LeExchange").Text = "NSE"
+            Member(print, "LeBranch").Text = "HO"
+            Dim printed = Answering(Sub() CType(Member(print, "SimpleButton1"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+            Assert.True(printed.Contains("C001 ANIL KUMAR 1500.00 ") AndAlso printed.Contains("CL01 ASHA RAO  1500.00"), String.Join(" | ", printed))
         Finally
             CloseAll(menu)
         End Try
@@ -516,7 +532,7 @@ Public Class LdOtherMastersTests
     ''' <summary>The FII/IC XLS field master adds a client's layout of two selections for a firm: its Save sends the
     ''' layout's file by FTP to the back office's host and hands it to sp_LdFiiCiXls, which keeps its fields.</summary>
     <Fact>
-    Public Sub FiiIcXlsFieldMasterSavesAClientsLayout()
+    Public Sub FiiIcXlsFieldMasterSavesBrowsesEditsAndDeletesAClientsLayout()
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
             Dim menu = LoggedInMenu()
             Try
@@ -537,6 +553,14 @@ Public Class LdOtherMastersTests
                 Assert.True(2L = CLng(Scalar("select count(*) from tblfiixls where cfirmnumber = '1' and cclientcode = 'CL01' and csegment = 'Cash Segment' and cheadervalue in ('TRADE DATE', 'QUANTITY')")), String.Join(" | ", saved))
                 Assert.Equal("sum(qty)", CStr(Scalar("select cretrivefield from tblfiixls where cfieldname = 'Quantity'")))
                 Assert.Equal(1L, CLng(Scalar("select count(*) from tblfiixlshead where cfirmnumber = '1' and cclientcode = 'CL01'")))
+                ' Browse finds it again; Edit changes a selection's caption in the grid.
+                Toolbar(bar, "Browse", "CL01")
+                Assert.Equal("CL01", Member(screen, "ctxtClientCode").Text)
+                Toolbar(bar, "Edit")
+                Dim selections As DevExpress.XtraGrid.Views.Grid.GridView = Member(screen, "grVwSelectionCriteria")
+                selections.SetRowCellValue(0, CType(Member(screen, "colCaption"), DevExpress.XtraGrid.Columns.GridColumn), "TRADE DT")
+                saved = Toolbar(bar, "Save", "Yes", "OK")
+                Assert.True(1L = CLng(Scalar("select count(*) from tblfiixls where cclientcode = 'CL01' and cfieldname = 'Trade Date' and cheadervalue = 'TRADE DT'")), String.Join(" | ", saved))
                 Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
                 Assert.True(0L = CLng(Scalar("select count(*) from tblfiixls where cclientcode = 'CL01'")) AndAlso 1L = CLng(Scalar("select count(*) from tblfiixls")), String.Join(" | ", deleted))
             Finally
