@@ -518,7 +518,7 @@ Public Class LdOtherMastersTests
             Assert.Equal(1L, CLng(Scalar("select count(*) from ldbo.fledger where firmnumber = '1' and exchange = 'NSE' and crdr = 'D' and ndebit = 1500 and narration = 'TO OPENING BALANCE B/F'")))
             Assert.Contains(saved, Function(m) m.EndsWith("Opening Balance Saved"))
             ' Its print lists each balance of the exchange and branch in the debit or the credit column.
-            CType(Member(screen, "BtnPrinter"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+            Answering(Sub() CType(Member(screen, "BtnPrinter"), DevExpress.XtraEditors.SimpleButton).PerformClick())
             Dim print = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.GetType().Name = "FrmLDOpeningBalPrint")
             Member(print, "LeExchange").Text = "NSE"
             Member(print, "LeBranch").Text = "HO"
