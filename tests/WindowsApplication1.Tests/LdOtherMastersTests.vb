@@ -120,6 +120,25 @@ Public Class LdOtherMastersTests
         Return table.Rows(0)(0)
     End Function
 
+    ''' <summary>Clicks the screen's Excel and gives the texts of the newest workbook it wrote to the program's output folder
+    ''' under this name.</summary>
+    Private Shared Function Exported(screen As Form, pattern As String) As String
+        Dim folder = CStr(GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcLocalOutPutFolder").GetValue(Nothing)).Replace("\", "/")
+        IO.Directory.CreateDirectory(folder)
+        Dim shown = Toolbar(screen, "brMainMenu", "Excel", "OK")
+        Dim written = New IO.DirectoryInfo(folder).GetFiles(pattern).OrderBy(Function(f) f.LastWriteTimeUtc).LastOrDefault()
+        Assert.True(written IsNot Nothing, String.Join(" | ", shown))
+        Dim text As New Text.StringBuilder
+        Using zip = IO.Compression.ZipFile.OpenRead(written.FullName)
+            For Each part In zip.Entries
+                Using reader As New IO.StreamReader(part.Open())
+                    text.Append(reader.ReadToEnd())
+                End Using
+            Next
+        End Using
+        Return text.ToString()
+    End Function
+
     ''' <summary>Closes the screens the test opened and enables their menu items again, as each screen's Exit does.</summary>
     Private Shared Sub CloseAll(menu As WindowsApplication1.frmMenu)
         For Each f In menu.MdiChildren
@@ -188,7 +207,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub RiskProfileMasterAddsEditsBrowsesAndDeletesProfiles()
+    Public Sub RiskProfileMasterAddsEditsExportsBrowsesAndDeletesProfiles()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuLDRiskProfileMaster", Nothing)
@@ -215,6 +234,7 @@ Public Class LdOtherMastersTests
             Member(screen, "ctxtAFLevelI").Text = "35"
             saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True("8" = Member(screen, "ctxtRiskCode").Text, String.Join(" | ", saved))
+            Assert.Contains(">35<", Exported(screen, "RiskProfile_*.xls"))
             Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "7")
             Assert.True("7" = Member(screen, "ctxtRiskCode").Text, String.Join(" | ", browsed))
 
@@ -270,7 +290,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     <Fact>
-    Public Sub PrefixMasterAddsEditsBrowsesAndDeletesASettlementsPrefixes()
+    Public Sub PrefixMasterAddsEditsExportsBrowsesAndDeletesASettlementsPrefixes()
         Dim menu = LoggedInMenu()
         Try
             Dim screen = Open(menu, "mnuldPrefixNumbermast", Nothing)
@@ -302,6 +322,7 @@ Public Class LdOtherMastersTests
             Member(screen, "ctxtContractPrefix").Text = "CB"
             saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True(2L = CLng(Scalar("select count(*) from ldbo.billprefix")) AndAlso "BB" = Member(screen, "ctxtBillPrefix").Text, String.Join(" | ", saved))
+            Assert.Contains(">BB<", Exported(screen, "ProfileNumber_*.xls"))
             Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "BX")
             Assert.True("BX" = Member(screen, "ctxtBillPrefix").Text, String.Join(" | ", browsed))
 
