@@ -7,17 +7,29 @@ Imports Xunit
 <Assembly: TestFramework("WindowsApplication1.Tests.KeepingTheTestDomain", "WindowsApplication1.Tests")>
 
 ''' <summary>
-''' xunit's own framework, but the tests' AppDomain is not unloaded after the run: unloading it finalizes the windows'
-''' fonts that are still held, in any order, and Mono's libgdiplus then freed one twice once all tests had passed (seen
-''' in CI), so the run was called aborted. Mono keeps a domain whose unload handler throws; the runner goes on and sends
-''' the results, and the test host is ended with the domain.
+''' xunit's own framework, with two guards against Mono's libgdiplus, which is not made for fonts deleted on another
+''' thread: a font that no window holds any more is left to the end of the test host instead of being deleted by the
+''' finalizer thread while the windows' thread draws text (that corrupted the heap, "double free or corruption" in
+''' GdipDeleteFont, in about one run in three); and the tests' AppDomain is not unloaded after the run, which finalized
+''' every object still held at once. Mono keeps a domain whose unload handler throws; the runner goes on and sends the
+''' results, and the test host is ended with the domain.
 ''' </summary>
 Public Class KeepingTheTestDomain
     Inherits Sdk.XunitTestFramework
     Public Sub New(sink As Abstractions.IMessageSink)
         MyBase.New(sink)
         AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Throw New CannotUnloadAppDomainException("kept until the test host ends")
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        Dim hidden = Reflection.BindingFlags.NonPublic
+        Call New HarmonyLib.Harmony("WindowsApplication1.Tests").Patch(
+            GetType(Drawing.Font).GetMethod("Finalize", hidden Or Reflection.BindingFlags.Instance),
+            prefix:=New HarmonyLib.HarmonyMethod(GetType(KeepingTheTestDomain).GetMethod(NameOf(LeavingTheFont), hidden Or Reflection.BindingFlags.Static)))
     End Sub
+
+    ''' <summary>Runs before Font.Finalize and skips it.</summary>
+    Private Shared Function LeavingTheFont() As Boolean
+        Return False
+    End Function
 End Class
 
 ' Drives the client's HO login through frmLogin's own code, as frmMenu's relogin does (OnLoginLoad, OnConnect,
