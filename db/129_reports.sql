@@ -719,3 +719,257 @@ INSERT INTO ldbo.tblccmclientisicmaster (clocalisiccode, cglobalisiccode, clocal
 ('L01', 'G01', 'LOCAL TRADE', 'GLOBAL TRADE');
 INSERT INTO zensatro.tblccmclfatcadetails (ncommonclientnumber, ctaxresidence1, ccountryofbirth, csourceofwealth)
 VALUES (2, 'US', 'IN', '01');
+
+-- The UTI bank status report (frmRptAll, mnuRptUTIBankStatus, clsReport.comRptUtiRelBankReport): each client with its
+-- demat account (CDSL, NSDL or the NRI products'), holders, guardian, dividend and charge banks, its trading banks
+-- other than the default one, its KRA UIDs and relationship ids and its CDD risk; the CDSL and NSDL status look-ups
+-- come over the depositories' links.
+ALTER TABLE zensatro.tblcdslcldetails ADD COLUMN IF NOT EXISTS ccdslstatus varchar(4000),
+    ADD COLUMN IF NOT EXISTS ncustomerstatuscode numeric, ADD COLUMN IF NOT EXISTS nbosubstatus numeric,
+    ADD COLUMN IF NOT EXISTS daccountopeningdate timestamp, ADD COLUMN IF NOT EXISTS ndpaumvalue numeric;
+ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS cnsdlclstatus varchar(4000),
+    ADD COLUMN IF NOT EXISTS ncustomerstatuscode varchar(4000), ADD COLUMN IF NOT EXISTS nbosubstatus varchar(4000),
+    ADD COLUMN IF NOT EXISTS daccountopeningdate timestamp, ADD COLUMN IF NOT EXISTS ndpaumvalue numeric,
+    ADD COLUMN IF NOT EXISTS cminorstatus varchar(4000);
+ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS neffledgerbalance numeric,
+    ADD COLUMN IF NOT EXISTS nldstockvalue numeric;
+ALTER TABLE zensatro.tblldclbankdetails ADD COLUMN IF NOT EXISTS cbankstatus varchar(4000),
+    ADD COLUMN IF NOT EXISTS ntrannumber numeric;
+ALTER TABLE zensatro.tblldcldpbank ADD COLUMN IF NOT EXISTS cbankstatus varchar(4000),
+    ADD COLUMN IF NOT EXISTS cuccclientcategory varchar(4000);
+ALTER TABLE zensatro.tblccmkracldetails ADD COLUMN IF NOT EXISTS nadharuidnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS crelid varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblldclshdet (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldclshdet ADD COLUMN IF NOT EXISTS cnameofsh varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpannumber varchar(4000), ADD COLUMN IF NOT EXISTS ddateofbirth timestamp;
+CREATE TABLE IF NOT EXISTS zensatro.tblldclthdet (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldclthdet ADD COLUMN IF NOT EXISTS cnameofth varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpannumber varchar(4000), ADD COLUMN IF NOT EXISTS ddateofbirth timestamp;
+CREATE TABLE IF NOT EXISTS zensatro.tblldclguardian (ncommonclientnumber numeric);
+CREATE TABLE IF NOT EXISTS zensatro.tblcdslclstholder (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblcdslclstholder ADD COLUMN IF NOT EXISTS cshfirstname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshmiddlename varchar(4000), ADD COLUMN IF NOT EXISTS cshlastname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshitpannumber varchar(4000), ADD COLUMN IF NOT EXISTS dshdob timestamp,
+    ADD COLUMN IF NOT EXISTS cthfirstname varchar(4000), ADD COLUMN IF NOT EXISTS cthmiddlename varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthlastname varchar(4000), ADD COLUMN IF NOT EXISTS cthitpannumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS dthdob timestamp;
+CREATE TABLE IF NOT EXISTS zensatro.tblnsdlclstholder (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblnsdlclstholder ADD COLUMN IF NOT EXISTS cshfirstname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cshitpannumber varchar(4000), ADD COLUMN IF NOT EXISTS cshdob timestamp,
+    ADD COLUMN IF NOT EXISTS cthfirstname varchar(4000), ADD COLUMN IF NOT EXISTS cthitpannumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cthdob timestamp;
+CREATE TABLE IF NOT EXISTS zensatro.tblcdslclbkdetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblcdslclbkdetails ADD COLUMN IF NOT EXISTS cdividendbankaccountnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdividendbankcode varchar(4000), ADD COLUMN IF NOT EXISTS cdividendbankbranch varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbankstatus varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblnsdlclbkdetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblnsdlclbkdetails ADD COLUMN IF NOT EXISTS caccountnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbankname varchar(4000), ADD COLUMN IF NOT EXISTS cbankmicrcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cifsccode varchar(4000), ADD COLUMN IF NOT EXISTS cbankstatus varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblcdslclguardian (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblcdslclguardian ADD COLUMN IF NOT EXISTS cguardianname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardianpannumber varchar(4000), ADD COLUMN IF NOT EXISTS nadharuidnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS dgdob timestamp;
+CREATE TABLE IF NOT EXISTS zensatro.tblnsdlclguardian (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblnsdlclguardian ADD COLUMN IF NOT EXISTS cguardianname varchar(4000),
+    ADD COLUMN IF NOT EXISTS c1stguardianpan varchar(4000), ADD COLUMN IF NOT EXISTS ddateofbirth timestamp;
+CREATE TABLE IF NOT EXISTS zensatro.tblutispecific (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblutispecific ADD COLUMN IF NOT EXISTS ccharges_bank_ac_no varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccharges_bank_name varchar(4000), ADD COLUMN IF NOT EXISTS ccharges_bank_micr_code varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccharges_branch_code varchar(4000), ADD COLUMN IF NOT EXISTS cbankstatus varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblnrisetup (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblnrisetup ADD COLUMN IF NOT EXISTS nproductcode numeric,
+    ADD COLUMN IF NOT EXISTS ntrannumber numeric;
+CREATE TABLE IF NOT EXISTS zensatro.tblcdslnricldetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblcdslnricldetails ADD COLUMN IF NOT EXISTS ndpid numeric,
+    ADD COLUMN IF NOT EXISTS cclientboid varchar(4000), ADD COLUMN IF NOT EXISTS ccdsldpintrefno varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdividendbankaccountnumber varchar(4000), ADD COLUMN IF NOT EXISTS cdividendbankcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdividendbankbranch varchar(4000), ADD COLUMN IF NOT EXISTS cbankstatus varchar(4000);
+CREATE TABLE IF NOT EXISTS dpcdsl.tbldpstatuslookup (cdpstatus varchar(2), cdpstatusdescription varchar(50));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblcustomerstatuslookup (ncustomerstatuscode numeric, ccustomerstatus varchar(50));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblcustomersubstatuslookup (ncustomerstatuscode numeric, ncustomersubstatuscode numeric,
+    ccustomerstatus varchar(50));
+-- valnum: the number a text holds (the NRI product's transaction number in its CDSL reference), else 0.
+CREATE OR REPLACE FUNCTION zensatro.valnum(value text) RETURNS text LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN value ~ '^\s*[-+]?[0-9]+(\.[0-9]+)?\s*$' THEN value ELSE '0' END
+$$;
+-- DECODE with five search/result pairs and a default (the holder type's rank, the account type's name).
+CREATE OR REPLACE FUNCTION zensatro.decode(expr anycompatible, s1 anycompatible, r1 text, s2 anycompatible, r2 text,
+                                s3 anycompatible, r3 text, s4 anycompatible, r4 text, s5 anycompatible, r5 text,
+                                otherwise text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr = s1 THEN r1 WHEN expr = s2 THEN r2 WHEN expr = s3 THEN r3 WHEN expr = s4 THEN r4
+              WHEN expr = s5 THEN r5 ELSE otherwise END
+$$;
+-- Oracle's TO_CHAR of a date with a language setting (an empty one: the session's).
+CREATE OR REPLACE FUNCTION zensatro.to_char(value timestamp, format text, nls text) RETURNS text LANGUAGE sql IMMUTABLE AS $$
+  SELECT to_char(value, format)
+$$;
+INSERT INTO dpcdsl.tbldpstatuslookup (cdpstatus, cdpstatusdescription) VALUES ('01', 'Active'), ('02', 'Suspended');
+INSERT INTO dpcdsl.tblcustomerstatuslookup (ncustomerstatuscode, ccustomerstatus) VALUES (1, 'Individual');
+INSERT INTO dpcdsl.tblcustomersubstatuslookup (ncustomerstatuscode, ncustomersubstatuscode, ccustomerstatus) VALUES
+(1, 1, 'Individual Resident');
+INSERT INTO zensatro.tblclacccategory (ccategorycode, ccategorydesc, nrisklevel) VALUES ('MED', 'Medium risk', 2);
+-- A CDSL client (Trading + DP) with its second holder, dividend, charge, default and one more trading bank, KRA UID,
+-- relationship id and CDD risk; an NSDL client (Standalone DP) with its dividend bank.
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus) VALUES
+(2901, 'C2901', 'NEHA JOSHI', 3, 'A'), (2902, 'C2902', 'KAVITA IYER', 4, 'A');
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber, ddateofbirth) VALUES
+(2901, 'ABCPJ2901K', '1985-03-10'), (2902, 'ABCPI2902K', '1979-11-02');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cfirmnumber, cowncode, neffledgerbalance, nldstockvalue) VALUES
+(2901, 'MAG-000001', 'NJ2901', 1500, 2500);
+INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber, ndpid, cclientboid, ccdslstatus, ncustomerstatuscode,
+    nbosubstatus, daccountopeningdate, ndpaumvalue) VALUES
+(2901, 12033500, '1203350000002901', '01', 1, 1, '2024-04-01', 10000);
+INSERT INTO zensatro.tblcdslclstholder (ncommonclientnumber, cshfirstname, cshmiddlename, cshlastname, cshitpannumber,
+    dshdob) VALUES (2901, 'RAHUL', 'K', 'JOSHI', 'ABCPJ2911K', '1983-07-21');
+INSERT INTO zensatro.tblcdslclbkdetails (ncommonclientnumber, cdividendbankaccountnumber, cdividendbankcode,
+    cdividendbankbranch, cbankstatus) VALUES (2901, '50100012901', '400240002', 'HDFC0000060', 'Active');
+INSERT INTO zensatro.tblutispecific (ncommonclientnumber, ccharges_bank_ac_no, ccharges_bank_name,
+    ccharges_bank_micr_code, ccharges_branch_code, cbankstatus) VALUES
+(2901, '91702901', 'AXIS BANK', '400211002', 'UTIB0000004', 'Active');
+INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbankcode, cbankname, cbankaccountnumber,
+    cbankmicrcode, cbankstatus, cuccclientcategory) VALUES
+(2901, 'MAG-000001', 'HDFC', 'HDFC BANK', '50100012901', '400240002', 'Active', 'Individual');
+INSERT INTO zensatro.tblldclbankdetails (ncommonclientnumber, cfirmnumber, cbankcode, cbankname, cbankaccountnumber,
+    cifsccode, cbankmicrcode, cbankstatus, ntrannumber) VALUES
+(2901, 'MAG-000001', 'HDFC', 'HDFC BANK', '50100012901', 'HDFC0000060', '400240002', 'Active', 1),
+(2901, 'MAG-000001', 'ICICI', 'ICICI BANK', '00042901', 'ICIC0000004', '400229004', 'Inactive', 2);
+INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, nadharuidnumber, crelid) VALUES
+(2901, 1, 'XXXXXXXX2901', 'REL2901'), (2901, 2, 'XXXXXXXX2911', 'REL2911');
+INSERT INTO zensatro.tblclcdddetails (ncommonclientnumber, cpannumber, ctype, crisktype, criskreason1, cpepflag,
+    csarremark, cdeticaremark) VALUES (2901, 'ABCPJ2901K', 'First Holder', 'MED', 'CASH DEPOSITS', 'N', 'NIL', 'CLEAR');
+INSERT INTO zensatro.tblnsdlcldetails (ncommonclientnumber, cdpid, cclientboid, cnsdlclstatus, ncustomerstatuscode,
+    nbosubstatus, daccountopeningdate, ndpaumvalue, cminorstatus) VALUES
+(2902, 'IN300214', '10002902', 'A', '1', '1', '2023-09-15', 5000, 'N');
+INSERT INTO zensatro.tblnsdlclbkdetails (ncommonclientnumber, caccountnumber, cbankname, cbankmicrcode, cifsccode,
+    cbankstatus) VALUES (2902, '00112902', 'CANARA BANK', '400015002', 'CNRB0000002', 'Active');
+
+-- Daily data verify (FrmDailyDataVerify, FrmDailydataverify_Helper): each transmitted client's L&D details in this
+-- database (its own code, names, contact, DP, bank and DP bank) beside the same fields of the back office's account
+-- over @cmldlink (ldfibs with its address, UCC, e-mail, bank, client, DP and DP bank rows); the clients whose fields
+-- differ are listed.
+ALTER TABLE zensatro.tblcldetails ADD COLUMN IF NOT EXISTS cclientfirstname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientmiddlename varchar(4000), ADD COLUMN IF NOT EXISTS cclientlastname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cstdisdcode varchar(4000), ADD COLUMN IF NOT EXISTS cresnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfaxnumber varchar(4000), ADD COLUMN IF NOT EXISTS cclientaddress1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientaddress2 varchar(4000), ADD COLUMN IF NOT EXISTS cclientaddress3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientcountry varchar(4000), ADD COLUMN IF NOT EXISTS cclientstate varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientcity varchar(4000), ADD COLUMN IF NOT EXISTS cclientpin varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccorrosaddress1 varchar(4000), ADD COLUMN IF NOT EXISTS ccorrosaddress2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccorrosaddress3 varchar(4000), ADD COLUMN IF NOT EXISTS ccorroscountry varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccorrosstate varchar(4000), ADD COLUMN IF NOT EXISTS ccorroscity varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccorrospin varchar(4000), ADD COLUMN IF NOT EXISTS cprefix varchar(4000),
+    ADD COLUMN IF NOT EXISTS cofficenumber varchar(4000), ADD COLUMN IF NOT EXISTS cfathersname varchar(4000);
+ALTER TABLE zensatro.tblldclcontactinfo ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS ddateofagreement timestamp, ADD COLUMN IF NOT EXISTS ctelephoneno1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctelephoneno2 varchar(4000), ADD COLUMN IF NOT EXISTS ctelephoneno3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpager varchar(4000), ADD COLUMN IF NOT EXISTS csebiregno varchar(4000),
+    ADD COLUMN IF NOT EXISTS creferredby varchar(4000), ADD COLUMN IF NOT EXISTS cactiveclient varchar(4000),
+    ADD COLUMN IF NOT EXISTS cmicrcode varchar(4000);
+CREATE TABLE IF NOT EXISTS zensatro.tblldcldpdetails (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblldcldpdetails ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdpcode varchar(4000), ADD COLUMN IF NOT EXISTS cdpid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbenificiaryaccount varchar(4000), ADD COLUMN IF NOT EXISTS cexchangecode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbenaccount varchar(4000), ADD COLUMN IF NOT EXISTS cpoagiven varchar(4000),
+    ADD COLUMN IF NOT EXISTS crestrict varchar(4000), ADD COLUMN IF NOT EXISTS nproductioncode numeric,
+    ADD COLUMN IF NOT EXISTS cmarginbenifit varchar(4000), ADD COLUMN IF NOT EXISTS cdefault varchar(4000);
+ALTER TABLE zensatro.tblldclbankdetails ADD COLUMN IF NOT EXISTS cpoagiven varchar(4000),
+    ADD COLUMN IF NOT EXISTS nproductcode numeric, ADD COLUMN IF NOT EXISTS cdefaultmode varchar(4000);
+ALTER TABLE zensatro.tblldcldpbank ADD COLUMN IF NOT EXISTS cclientlevelpassword varchar(4000),
+    ADD COLUMN IF NOT EXISTS cconfirmclientpassword varchar(4000), ADD COLUMN IF NOT EXISTS ccashsegment varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfuturetrades varchar(4000), ADD COLUMN IF NOT EXISTS coptiontrades varchar(4000),
+    ADD COLUMN IF NOT EXISTS cdpcode varchar(4000), ADD COLUMN IF NOT EXISTS cdpid varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbenificiaryaccount varchar(4000), ADD COLUMN IF NOT EXISTS cpoagiven varchar(4000),
+    ADD COLUMN IF NOT EXISTS cclientminorstatus varchar(4000), ADD COLUMN IF NOT EXISTS cenableclientaccess varchar(4000),
+    ADD COLUMN IF NOT EXISTS cbankcode6a7a varchar(4000), ADD COLUMN IF NOT EXISTS nproductcode numeric;
+ALTER TABLE ldbo.accountaddressdetail ADD COLUMN IF NOT EXISTS csecondname varchar(100),
+    ADD COLUMN IF NOT EXISTS clastname varchar(100), ADD COLUMN IF NOT EXISTS sebiregno varchar(30),
+    ADD COLUMN IF NOT EXISTS ccorraddress1 varchar(100), ADD COLUMN IF NOT EXISTS ccorraddress2 varchar(100),
+    ADD COLUMN IF NOT EXISTS ccorraddress3 varchar(100), ADD COLUMN IF NOT EXISTS ccorrcountry varchar(50),
+    ADD COLUMN IF NOT EXISTS ccorrstate varchar(50), ADD COLUMN IF NOT EXISTS ccorrcity varchar(50),
+    ADD COLUMN IF NOT EXISTS ncorrpincode numeric(6);
+ALTER TABLE ldbo.accountbank ADD COLUMN IF NOT EXISTS bankcode varchar(20), ADD COLUMN IF NOT EXISTS bankname varchar(100),
+    ADD COLUMN IF NOT EXISTS acnumber varchar(30), ADD COLUMN IF NOT EXISTS bankaccounttype varchar(20),
+    ADD COLUMN IF NOT EXISTS bankbranchcode varchar(20), ADD COLUMN IF NOT EXISTS cmicrbankcode varchar(20),
+    ADD COLUMN IF NOT EXISTS cpowerofattorney varchar(1), ADD COLUMN IF NOT EXISTS nproductcode numeric,
+    ADD COLUMN IF NOT EXISTS cdefaultmode varchar(10);
+ALTER TABLE ldbo.clemaildetail ADD COLUMN IF NOT EXISTS cclientlevelpassword varchar(30),
+    ADD COLUMN IF NOT EXISTS cconfirmclientpassword varchar(30);
+ALTER TABLE ldbo.clientbank ADD COLUMN IF NOT EXISTS cchequeprintname varchar(100),
+    ADD COLUMN IF NOT EXISTS cifsccode varchar(20), ADD COLUMN IF NOT EXISTS nproductcode varchar(10),
+    ADD COLUMN IF NOT EXISTS cdefaultmode varchar(10);
+CREATE TABLE IF NOT EXISTS ldbo.tblclientuccdetail (cfirmnumber varchar(10), cinternalcode varchar(20), cclientcode varchar(20),
+    cuccclientcategory varchar(10), ddateofbirth timestamp, dagreementdate timestamp);
+CREATE TABLE IF NOT EXISTS ldbo.cldetail (firmnumber varchar(10), code varchar(20), oowncode varchar(20), active varchar(1),
+    cenableclientaccess varchar(1));
+CREATE TABLE IF NOT EXISTS ldbo.cldp (firmnumber varchar(10), oowncode varchar(20), dpcode varchar(20), dpid varchar(20),
+    benificiaryacct varchar(20), cexchange varchar(10), cfirmbenificiary varchar(1), cpowerofattorney varchar(1),
+    crestrictoutgoing varchar(1), nproductcode numeric, cmarginbenefit varchar(1), cldefault varchar(1));
+CREATE TABLE IF NOT EXISTS ldbo.accountgensplit (firmnumber varchar(10), oowncode varchar(20), dpcode varchar(20), dpid varchar(20),
+    benificiaryacct varchar(20));
+CREATE TABLE IF NOT EXISTS ldbo.accountgensub (firmnumber varchar(10), oowncode varchar(20), cbankcode varchar(20));
+-- DECODE of a number with one pair and a default, both numbers (the correspondence pin code, else the permanent one).
+CREATE OR REPLACE FUNCTION zensatro.decode(expr numeric, s1 integer, r1 numeric, otherwise numeric) RETURNS numeric
+LANGUAGE sql IMMUTABLE AS $$ SELECT CASE WHEN expr = s1 THEN r1 ELSE otherwise END $$;
+-- C0001's details are the back office's own; C0002's mobile number there is another.
+UPDATE zensatro.tblldcldetails SET cowncode = 'OWN000' || ncommonclientnumber WHERE ncommonclientnumber IN (1, 2);
+UPDATE zensatro.tblldcldetails SET cterminalid = 'UCC0002' WHERE ncommonclientnumber = 2;
+UPDATE zensatro.tblcldetails SET cclientfirstname = split_part(c.cclientname, ' ', 1),
+    cclientlastname = split_part(c.cclientname, ' ', 2), cstdisdcode = '022', cclientaddress1 = '12 MG ROAD',
+    cclientcity = 'MUMBAI', cclientpin = '400001', ccorrosaddress1 = '12 MG ROAD', ccorroscity = 'MUMBAI',
+    ccorrospin = '400001', cfathersname = ' '
+  FROM zensatro.tblclmast c WHERE c.ncommonclientnumber = tblcldetails.ncommonclientnumber AND c.ncommonclientnumber IN (1, 2);
+INSERT INTO zensatro.tblldclcontactinfo (ncommonclientnumber, cfirmnumber, ddateofagreement, ctelephoneno1, ctelephoneno2,
+    ctelephoneno3, cpager, csebiregno, creferredby, cactiveclient, cmicrcode) VALUES
+(1, 'F01', '2024-01-10', ' ', ' ', ' ', ' ', ' ', ' ', 'Y', ' '), (2, 'F01', '2024-01-10', ' ', ' ', ' ', ' ', ' ', ' ', 'Y', ' ');
+INSERT INTO zensatro.tblldcldpdetails (ncommonclientnumber, cfirmnumber, cdpcode, cdpid, cbenificiaryaccount, cexchangecode,
+    cbenaccount, cpoagiven, crestrict, nproductioncode, cmarginbenifit, cdefault) VALUES
+(1, 'F01', 'CDSL', '12033500', '1203350000000001', 'BSE', 'N', 'N', 'N', 0, 'N', 'Y'),
+(2, 'F01', 'CDSL', '12033500', '1203350000000002', 'BSE', 'N', 'N', 'N', 0, 'N', 'Y');
+UPDATE zensatro.tblldclbankdetails SET cpoagiven = 'N', crtgsname = 'ASHA RAO', nproductcode = 0, cdefaultmode = 'NEFT'
+ WHERE ncommonclientnumber = 1 AND cfirmnumber = 'F01';
+INSERT INTO zensatro.tblldclbankdetails (ncommonclientnumber, cfirmnumber, cbankcode, cbankname, cbankaccountnumber,
+    cifsccode, cbranchcode, nbankaccounttype, cpoagiven, crtgsname, nproductcode, cdefaultmode) VALUES
+(2, 'F01', 'CNRB', 'CANARA BANK', '11220002', 'CNRB0000002', 'DADAR', 1, 'N', 'VIKRAM DESAI', 0, 'NEFT');
+UPDATE zensatro.tblldcldpbank SET cbankcode = CASE ncommonclientnumber WHEN 1 THEN 'SBI' ELSE 'CNRB' END,
+    cbankaccountnumber = CASE ncommonclientnumber WHEN 1 THEN '30010001' ELSE '11220002' END, nbankaccounttype = 1,
+    cdefaultmode = 'NEFT', ccashsegment = ' ', cfuturetrades = ' ', coptiontrades = ' ', cdpcode = 'CDSL', cdpid = '12033500',
+    cbenificiaryaccount = '120335000000000' || ncommonclientnumber, cpoagiven = 'N', cclientminorstatus = 'N',
+    cenableclientaccess = 'Y', cbankcode6a7a = CASE ncommonclientnumber WHEN 1 THEN 'SBI' ELSE 'CNRB' END, nproductcode = 0,
+    cuccclientcategory = '01'
+ WHERE ncommonclientnumber IN (1, 2) AND cfirmnumber = 'F01';
+INSERT INTO zensatro.ldfibs (firmnumber, code, oowncode, fibsacct, fibstype, ctermcode, brcode, family) VALUES
+('F01', 'CL0001', 'OWN0001', 'ASHA', 'Client', NULL, 'BR02', 'F001'),
+('F01', 'CL0002', 'OWN0002', 'VIKRAM', 'Client', 'UCC0002', 'BR01', 'F002');
+INSERT INTO ldbo.accountaddressdetail (firmnumber, code, oowncode, clastname, cstdno, mobile, pangir, address1, city, pincode,
+    ccorraddress1, ccorrcity, ncorrpincode) VALUES
+('F01', 'CL0001', 'OWN0001', 'RAO', '022', '9800000001', 'ABCPR1234K', '12 MG ROAD', 'MUMBAI', 400001, '12 MG ROAD', 'MUMBAI', 400001),
+('F01', 'CL0002', 'OWN0002', 'DESAI', '022', '9800000022', 'ABCPD5678L', '12 MG ROAD', 'MUMBAI', 400001, '12 MG ROAD', 'MUMBAI', 400001);
+INSERT INTO ldbo.tblclientuccdetail (cfirmnumber, cinternalcode, cclientcode, cuccclientcategory, ddateofbirth, dagreementdate) VALUES
+('F01', 'CL0001', 'OWN0001', '01', NULL, '2024-01-10'), ('F01', 'CL0002', 'OWN0002', '01', '1980-06-15', '2024-01-10');
+INSERT INTO ldbo.clemaildetail (firmnumber, code, oowncode, email) VALUES
+('F01', 'CL0001', 'OWN0001', 'asha.rao@example.com'), ('F01', 'CL0002', 'OWN0002', NULL);
+INSERT INTO ldbo.accountbank (firmnumber, code, oowncode, bankcode, bankname, acnumber, bankaccounttype, cpowerofattorney,
+    nproductcode, cdefaultmode) VALUES
+('F01', 'CL0001', 'OWN0001', 'SBI', 'STATE BANK', '30010001', 'Savings', 'N', 0, 'NEFT'),
+('F01', 'CL0002', 'OWN0002', 'CNRB', 'CANARA BANK', '11220002', 'Savings', 'N', 0, 'NEFT');
+INSERT INTO ldbo.cldetail (firmnumber, code, oowncode, active, cenableclientaccess) VALUES
+('F01', 'CL0001', 'OWN0001', 'Y', 'Y'), ('F01', 'CL0002', 'OWN0002', 'Y', 'Y');
+INSERT INTO ldbo.cldp (firmnumber, oowncode, dpcode, dpid, benificiaryacct, cexchange, cfirmbenificiary, cpowerofattorney,
+    crestrictoutgoing, nproductcode, cmarginbenefit, cldefault) VALUES
+('F01', 'OWN0001', 'CDSL', '12033500', '1203350000000001', 'BSE', 'N', 'N', 'N', 0, 'N', 'Y'),
+('F01', 'OWN0002', 'CDSL', '12033500', '1203350000000002', 'BSE', 'N', 'N', 'N', 0, 'N', 'Y');
+INSERT INTO ldbo.clientbank (firmnumber, code, oowncode, bankcode, bankname, bankaccountnumber, bankaccounttype,
+    bankbranchcode, cpowerofattorney, cchequeprintname, cifsccode, cdefaultmode) VALUES
+('F01', 'CL0001', 'OWN0001', 'SBI', 'STATE BANK', '30010001', 'Savings', 'FORT', 'N', 'ASHA RAO', 'SBIN0000001', 'NEFT'),
+('F01', 'CL0002', 'OWN0002', 'CNRB', 'CANARA BANK', '11220002', 'Savings', 'DADAR', 'N', 'VIKRAM DESAI', 'CNRB0000002', 'NEFT');
+INSERT INTO ldbo.accountgensplit (firmnumber, oowncode, dpcode, dpid, benificiaryacct) VALUES
+('F01', 'OWN0001', 'CDSL', '12033500', '1203350000000001'), ('F01', 'OWN0002', 'CDSL', '12033500', '1203350000000002');
+INSERT INTO ldbo.accountgensub (firmnumber, oowncode, cbankcode) VALUES ('F01', 'OWN0001', 'SBI'), ('F01', 'OWN0002', 'CNRB');
+
+-- The SSL common report (frmRptAll's stock holding report, item mnuRptCALTENEXUcc): the BSE and NSE UCC reports list
+-- the clients whose UCC is to be exported to that exchange.
+ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cbseuccexport varchar(1),
+    ADD COLUMN IF NOT EXISTS cnseuccexport varchar(1);
+UPDATE zensatro.tblldcldetails SET cbseuccexport = 'Y' WHERE ncommonclientnumber = 2;

@@ -190,15 +190,6 @@ Partial Public Class frmMenu
         mnuNomineeDetails.Enabled = False
     End Sub
 
-    Private Sub mnuRptSHCILUcc_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptSHCILUcc.ItemClick
-        ' New report instance per click, told apart only by its pnMenuIndex.
-        Dim ofrm As New frmRptAll
-        MainformDisplay()
-        ofrm.MdiParent = Me
-        ofrm.pnMenuIndex = 55
-        ofrm.Show()
-    End Sub
-
     Private Sub mnuPANReconciliation_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPANReconciliation.ItemClick
         Dim pnAction As String = "PANRECONCILIATION"
         Dim pnReason As String = ""

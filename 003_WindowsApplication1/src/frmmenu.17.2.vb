@@ -146,4 +146,14 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuRptSHCILUcc_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptCALTENEXUcc.ItemClick
+        ' New report instance per click, told apart only by its pnMenuIndex. The designer names this item
+        ' (Common Report under SSL Reports) mnuRptCALTENEXUcc.
+        Dim ofrm As New frmRptAll
+        MainformDisplay()
+        ofrm.MdiParent = Me
+        ofrm.pnMenuIndex = 55
+        ofrm.Show()
+    End Sub
+
 End Class

@@ -110,7 +110,8 @@ Public Class ReportsTests
         Get
             Return New TheoryData(Of String, Integer) From {{"mnurptclient", 1}, {"mnurptverify", 2}, {"mnurptnverify", 3}, {"mnuRptInventory", 26}, {"mnuUserlistReport", 36},
                 {"mnuRptUserGroupProfile", 35}, {"mnuUserOracleAudit", 39}, {"mnurptFATCA", 48}, {"mnurptageing", 30}, {"mnuCDDClientDetilsRpt", 51},
-                {"mnuRptStateChargesReport", 63}, {"mnuRptUTIBankStatus", 56}, {"mnuRptUtiUIDAuth", 54}, {"mnuRptutiCIP", 53}, {"mnurptInwardDetails", 49}, {"mnurptTeleAuditor", 47}}
+                {"mnuRptStateChargesReport", 63}, {"mnuRptUTIBankStatus", 56}, {"mnuRptUtiUIDAuth", 54}, {"mnuRptutiCIP", 53}, {"mnurptInwardDetails", 49}, {"mnurptTeleAuditor", 47},
+                {"mnuRptCALTENEXUcc", 55}}
         End Get
     End Property
 
@@ -221,7 +222,8 @@ Public Class ReportsTests
                 {"mnuRptUtiUIDAuth", "UID Auth Status", "Client Code", "C0002"},
                 {"mnuRptutiCIP", "CIP Report", "SA Score", "42"},
                 {"mnuCDDClientDetilsRpt", "CDD Report", "PAN Number", "ABCPD5678L"},
-                {"mnurptFATCA", "FATCA Details Report", "Source Of Wealth", "SALARY"}}
+                {"mnurptFATCA", "FATCA Details Report", "Source Of Wealth", "SALARY"},
+                {"mnuRptCALTENEXUcc", "BSE UCC Report", "UCC code", "UCC0002"}}
         End Get
     End Property
 
@@ -260,6 +262,58 @@ Public Class ReportsTests
             Assert.Contains("CLIENTCODE", lines(0))
             Assert.Contains(lines, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI"))
             IO.File.Delete(file)
+        End Using
+    End Sub
+
+    ''' <summary>The UTI bank status report lists each client with its demat account, holders and banks: the CDSL client's
+    ''' beneficiary type comes from the CDSL status look-ups over the depository's link, the NSDL client's dividend bank
+    ''' from its NSDL bank details (db/129).</summary>
+    <Fact>
+    Public Sub UtiBankStatusReportListsEachClientsDematAccountAndBanks()
+        Using menu = LoggedInMenu()
+            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, "mnuRptUTIBankStatus")
+            CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
+            CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmRefresh")))
+            Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim row = Function(client As Integer) Enumerable.Range(0, grid.RowCount).Single(Function(r) CInt(grid.GetRowCellValue(r, "NCOMMONCLIENTNUMBER")) = client)
+            Dim cdsl = row(2901)
+            Assert.Equal("Trading + DP", grid.GetRowCellValue(cdsl, "Trading / Standalone DP"))
+            Assert.Equal("Individual", grid.GetRowCellValue(cdsl, "Ben Type"))
+            Assert.Equal("Individual Resident", grid.GetRowCellValue(cdsl, "Ben Sub Type"))
+            Assert.Equal("RAHUL K JOSHI", grid.GetRowCellValue(cdsl, "Second holder Name"))
+            Assert.Equal("AXIS BANK", grid.GetRowCellValue(cdsl, "Charge Bank Name"))
+            Assert.Equal("HDFC BANK", grid.GetRowCellValue(cdsl, "Default Bank Name"))
+            ' The trading banks other than the default one, in order.
+            Assert.Equal("ICICI BANK", grid.GetRowCellValue(cdsl, "1st Add Bank Name"))
+            Assert.Equal("MED", grid.GetRowCellValue(cdsl, "Risk Rating "))
+            Assert.Equal("REL2911", grid.GetRowCellValue(cdsl, "REL ID for 2nd holder"))
+            Assert.Equal(14000D, CDec(grid.GetRowCellValue(cdsl, "Holding as per Account")))
+            Dim nsdl = row(2902)
+            Assert.Equal("IN300214", grid.GetRowCellValue(nsdl, "Demat ID"))
+            Assert.Equal("00112902", grid.GetRowCellValue(nsdl, "Dividend Bank ACC No"))
+            Assert.Equal("Resident", grid.GetRowCellValue(nsdl, "Ben Type"))
+        End Using
+    End Sub
+
+    ''' <summary>Daily data verify compares each transmitted client's details with the back office's account (db/129: C0001
+    ''' alike on both sides, C0002's mobile number another there) and lists both sides of the client that differs.</summary>
+    <Fact>
+    Public Sub DailyDataVerifyListsTheClientWhoseDetailsDifferFromTheBackOffice()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.FrmDailyDataVerify)(menu, "mnudailyDataVerify")
+            CType(Member(screen, "dtxtDatefrom"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
+            CType(Member(screen, "dtxtDateTo"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
+            ' The user works in the second grid, where the compared rows go.
+            Dim second = CType(Member(screen, "VgrConDataVerify2"), DevExpress.XtraVerticalGrid.VGridControl)
+            Run(screen, "VgrConDataVerify1_Enter", second, EventArgs.Empty)
+            ' The own code list left with none ticked: every client is compared.
+            CType(Member(screen, "chkcboOwnCode"), DevExpress.XtraEditors.CheckedComboBoxEdit).EditValue = ""
+            Assert.Empty(LoginTests.Answering(Sub() CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            Dim rows = CType(second.DataSource, DataTable).Rows.Cast(Of DataRow)().ToList()
+            Assert.Equal({"OWN0002", "OWN0002"}, rows.Select(Function(r) CStr(r("OwnCode"))))
+            Assert.Equal({"9800000002", "9800000022"}, rows.Select(Function(r) CStr(r("MobileNo"))).OrderBy(Function(m) m))
+            Assert.True(CType(Member(screen, "cmdExport"), Control).Enabled)
         End Using
     End Sub
 
