@@ -18,11 +18,19 @@ Public Class ReportsTests
         target.GetType().GetMethod(name, Hidden).Invoke(target, args)
     End Sub
 
-    ''' <summary>Logs the seeded user in (HO) through frmLogin's own code and opens frmMenu.</summary>
-    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+    ''' <summary>The program's login type: HO (0) or Branch (1), whose data calls go through the service.</summary>
+    Private Shared ReadOnly LoginType As FieldInfo = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
+
+    ''' <summary>Logs the seeded user in (HO, or Branch through the service's host) through frmLogin's own code and opens frmMenu.</summary>
+    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            LoginTests.Answering(Sub()
+                                     ok = login.OnLoginLoad()
+                                     ' The Branch type reaches the login control as frmMenu's relogin brings it.
+                                     LoginType.SetValue(Nothing, If(branch, 1, 0))
+                                     ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                 End Sub)
             Assert.True(ok)
         End Using
         Dim menu As New WindowsApplication1.frmMenu()
@@ -267,10 +275,22 @@ Public Class ReportsTests
 
     ''' <summary>The UTI bank status report lists each client with its demat account, holders and banks: the CDSL client's
     ''' beneficiary type comes from the CDSL status look-ups over the depository's link, the NSDL client's dividend bank
-    ''' from its NSDL bank details (db/129).</summary>
-    <Fact>
-    Public Sub UtiBankStatusReportListsEachClientsDematAccountAndBanks()
-        Using menu = LoggedInMenu()
+    ''' from its NSDL bank details (db/129). On a Branch login the same SQL runs through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub UtiBankStatusReportListsEachClientsDematAccountAndBanks(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Try
+            UtiBankStatusReportLists(branch)
+        Finally
+            LoginType.SetValue(Nothing, 0)
+            If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
+        End Try
+    End Sub
+
+    Private Shared Sub UtiBankStatusReportLists(branch As Boolean)
+        Using menu = LoggedInMenu(branch)
             Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, "mnuRptUTIBankStatus")
             CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
             CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
@@ -310,9 +330,10 @@ Public Class ReportsTests
             ' The own code list left with none ticked: every client is compared.
             CType(Member(screen, "chkcboOwnCode"), DevExpress.XtraEditors.CheckedComboBoxEdit).EditValue = ""
             Assert.Empty(LoginTests.Answering(Sub() CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            ' Other tests' transmitted clients may show too: C0002's own code shows on both sides, C0001's on neither.
             Dim rows = CType(second.DataSource, DataTable).Rows.Cast(Of DataRow)().ToList()
-            Assert.Equal({"OWN0002", "OWN0002"}, rows.Select(Function(r) CStr(r("OwnCode"))))
-            Assert.Equal({"9800000002", "9800000022"}, rows.Select(Function(r) CStr(r("MobileNo"))).OrderBy(Function(m) m))
+            Assert.Equal({"9800000002", "9800000022"}, rows.Where(Function(r) CStr(r("OwnCode")) = "OWN0002").Select(Function(r) CStr(r("MobileNo"))).OrderBy(Function(m) m))
+            Assert.DoesNotContain(rows, Function(r) CStr(r("OwnCode")) = "OWN0001")
             Assert.True(CType(Member(screen, "cmdExport"), Control).Enabled)
         End Using
     End Sub
