@@ -424,7 +424,7 @@ Namespace DevExpress.XtraVerticalGrid
             Next
         End Sub
 
-        Private Function AllRows() As List(Of Rows.BaseRow)
+        Friend Function AllRows() As List(Of Rows.BaseRow)
             Dim list As New List(Of Rows.BaseRow)
             Dim walk As Action(Of Rows.VGridRows) = Nothing
             walk = Sub(rs)
@@ -444,6 +444,13 @@ Namespace DevExpress.XtraVerticalGrid
             Set(value As Object)
                 _dataSource = value
                 _record = 0
+                ' As DevExpress's grid does, a grid without rows shows a row for each field of the data it is given.
+                Dim list = If(Rows.Count = 0, ListSource.GetList(value, DataMember), Nothing)
+                If list IsNot Nothing Then
+                    For Each field As System.ComponentModel.PropertyDescriptor In ListBindingHelper.GetListItemProperties(list)
+                        Rows.Add(New Rows.EditorRow(field.Name))
+                    Next
+                End If
                 ShowRows()
             End Set
         End Property

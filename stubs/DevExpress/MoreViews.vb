@@ -72,6 +72,21 @@ Namespace DevExpress.XtraReports.UI
 
         Friend Overrides Sub PrintInto(cells As List(Of Tuple(Of PointF, String)), row As Object, offset As PointF)
             Dim view = TryCast(TryCast(WinControl, Global.DevExpress.XtraGrid.GridControl)?.MainView, Global.DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim vertical = TryCast(WinControl, Global.DevExpress.XtraVerticalGrid.VGridControl)
+            If vertical IsNot Nothing Then
+                If Not Prepare(row) Then Return
+                ' A vertical grid prints a line for each row: its caption, then its value in each record.
+                Dim from As New PointF(offset.X + LocationF.X, offset.Y + LocationF.Y)
+                Dim lines = vertical.AllRows().Where(Function(x) x.Visible).ToList()
+                For r = 0 To lines.Count - 1
+                    cells.Add(Tuple.Create(New PointF(from.X, from.Y + 12 * r), lines(r).Properties.Caption))
+                    For k = 0 To vertical.RecordCount - 1
+                        cells.Add(Tuple.Create(New PointF(from.X + k + 1, from.Y + 12 * r), Convert.ToString(vertical.GetCellValue(lines(r), k))))
+                    Next
+                Next
+                RaiseAfterPrint()
+                Return
+            End If
             If view Is Nothing Then
                 MyBase.PrintInto(cells, row, offset)
                 Return

@@ -335,6 +335,9 @@ Public Class ReportsTests
             Assert.Equal({"9800000002", "9800000022"}, rows.Where(Function(r) CStr(r("OwnCode")) = "OWN0002").Select(Function(r) CStr(r("MobileNo"))).OrderBy(Function(m) m))
             Assert.DoesNotContain(rows, Function(r) CStr(r("OwnCode")) = "OWN0001")
             Assert.True(CType(Member(screen, "cmdExport"), Control).Enabled)
+            ' Print previews the second grid's rows through ReportLdDailyDataVerify.
+            Dim printed = ShownRows(Sub() CType(Member(screen, "cmdPrint"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+            Assert.Contains(printed, Function(l) l.Contains("MobileNo") AndAlso l.Contains("9800000022"))
         End Using
     End Sub
 
