@@ -269,3 +269,107 @@ CREATE FUNCTION zensatro.decode(v anyelement, s1 anyelement, r1 text, s2 anyelem
 LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE v WHEN s1 THEN r1 WHEN s2 THEN r2 WHEN s3 THEN r3 WHEN s4 THEN r4 WHEN s5 THEN r5 WHEN s6 THEN r6 ELSE d END
 $$;
+
+-- Bulk sub-brokerage variation (frmBulkSubBrokerage): the L&D companies (firms), their branches and exchanges its
+-- look-ups read, the clients it lists (vw_cm_client_details over the client master: three clients 2471-2473 of firm
+-- F01's branch SB24 in family FAM24), the sub-brokers its code boxes check (brokertable, knowyourclient), the
+-- authorised customers of its main grid, and the sub-brokerage structure IN_SVL keeps for the clients of the range
+-- chosen, one row a client, exchange and sub-broker slot (zensatro_t_commission_subbroker_hist, whose client and
+-- firm columns the save's check names).
+CREATE TABLE zensatro.ld_companies (company_code varchar(10), company_name varchar(100), comp_delete_flag varchar(1));
+CREATE TABLE zensatro.ld_branches (company_code varchar(10), branch_code varchar(20), client_code varchar(20),
+    branch_delete_flag varchar(1));
+CREATE TABLE zensatro.ld_companies_exchanges (company_code varchar(10), exchange_code varchar(10),
+    segment_code varchar(10), company_exch_delete_flag varchar(1));
+CREATE TABLE zensatro.customers (cust_client_code varchar(20), cust_name1 varchar(100), cust_mobile_pager varchar(20),
+    cust_client_status varchar(1), cust_auth_user varchar(1), cust_auth_by varchar(20));
+CREATE TABLE zensatro.brokertable (sub_code varchar(20), sub_name varchar(100), family_code varchar(20),
+    branch_cd varchar(20), firmname varchar(10), add1 varchar(100));
+CREATE TABLE zensatro.knowyourclient (family_code varchar(20), cli_name varchar(100), branch_cd varchar(20),
+    remark varchar(1), tag_sb varchar(1), sub_cd varchar(20), firmname varchar(10));
+CREATE VIEW zensatro.vw_cm_client_details AS
+SELECT c.cclientcode AS clientcode, c.cclientname AS clientname, d.cfamilycode AS familycode, d.cbranchcode AS branchcode,
+       d.cfirmnumber AS firmname
+  FROM zensatro.tblclmast c JOIN zensatro.tblldcldetails d ON d.ncommonclientnumber = c.ncommonclientnumber;
+CREATE TABLE zensatro.zensatro_t_commission_subbroker_hist (firm_id varchar(10), client_code varchar(20),
+    exchange_code varchar(10), broker_level numeric, client_sub_broker varchar(20), njobbing numeric, ndelivery numeric,
+    nfutures numeric, noptions numeric, nslbm numeric, nmaxbrokerage numeric, dvalidfrom date, dvalidto date,
+    corigin varchar(1), cuserid varchar(30), dentrydate timestamp DEFAULT now());
+
+INSERT INTO zensatro.ld_companies VALUES ('F01', 'FIRM ONE SECURITIES', 'N'), ('F09', 'CLOSED FIRM', 'Y');
+INSERT INTO zensatro.ld_branches VALUES ('F01', 'HO', 'HO01', 'N'), ('F01', 'SB24', 'SB2401', 'N');
+INSERT INTO zensatro.ld_companies_exchanges VALUES ('F01', 'BSE', 'CM', 'N'), ('F01', 'NSE', 'CM', 'N');
+INSERT INTO zensatro.customers VALUES ('CB2471', 'ANITA DESAI', '9800000471', 'A', 'A', 'CCMADMIN'),
+    ('CB2472', 'VIKRAM SETH', '9800000472', 'A', 'A', 'CCMADMIN'), ('CB2479', 'NOT AUTHORISED', '9800000479', 'A', 'N', NULL);
+INSERT INTO zensatro.brokertable VALUES ('SB2401', 'SUB BROKER ONE', 'FAM24', 'SB24', 'F01', ''),
+    ('SB2402', 'SUB BROKER TWO', 'FAM24', 'SB24', 'F01', 'NOT IN UCC');
+INSERT INTO zensatro.knowyourclient VALUES ('FAM24', 'SUB BROKER ONE', 'SB24', 'C', 'Y', 'SB2401', 'F01');
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype,
+    cclientstatus) VALUES
+(2471, 'CB2471', 'ANITA DESAI', current_date, 1, 'T'),
+(2472, 'CB2472', 'VIKRAM SETH', current_date, 1, 'T'),
+(2473, 'CB2473', 'LATA IYER', current_date, 1, 'T');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cfamilycode, cterminalid) VALUES
+(2471, 'SB24', 'F01', 'FAM24', 'UCC2471'), (2472, 'SB24', 'F01', 'FAM24', 'UCC2472'), (2473, 'SB24', 'F01', 'FAM24', 'UCC2473');
+
+-- The value of one name of IN_SVL's list ("name=value|name=value|..."), '' when the list does not name it.
+CREATE FUNCTION zensatro.fn_svlvalue(iclist varchar, icname varchar) RETURNS varchar
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT coalesce((SELECT substr(x, length(icname) + 2) FROM unnest(string_to_array(iclist, '|')) x
+                    WHERE x LIKE icname || '=%' LIMIT 1), '')
+$$;
+
+-- IN_SVL keeps the sub-brokerage structure for the clients of the firm, branch, family range (sBranchCd to
+-- sFamilyCde, as the screen sends them) and client range given: for each exchange ticked and each sub-broker slot
+-- with a code, the slot's jobbing, delivery, futures, options and SLBM shares and its maximum from the new date on,
+-- closing the slot's earlier structure on the old date. It answers "99" and the count (the program's procedures'
+-- answer that commits), or "01" when no client is in the range.
+CREATE OR REPLACE PROCEDURE zensatro.in_svl(OUT oresult varchar, IN iclist varchar, IN icuser varchar, IN icbranch varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  v_firm varchar := zensatro.fn_svlvalue(iclist, 'sCliFirmCode');
+  v_branch varchar := zensatro.fn_svlvalue(iclist, 'sBranchCode');
+  v_famfrom varchar := zensatro.fn_svlvalue(iclist, 'sBranchCd');
+  v_famto varchar := zensatro.fn_svlvalue(iclist, 'sFamilyCde');
+  v_clfrom varchar := zensatro.fn_svlvalue(iclist, 'sCodeFrom');
+  v_clto varchar := zensatro.fn_svlvalue(iclist, 'sCodeTo');
+  v_exchanges varchar[] := array_remove(string_to_array(zensatro.fn_svlvalue(iclist, 'sExchangeCode'), ','), '');
+  v_new date := to_date(zensatro.fn_svlvalue(iclist, 'sNewEffectiveDate'), 'DD/Mon/YYYY');
+  v_old date := to_date(zensatro.fn_svlvalue(iclist, 'sOldEffectiveDate'), 'DD/Mon/YYYY');
+  v_origin varchar := zensatro.fn_svlvalue(iclist, 'sOrigin');
+  v_codes varchar[] := ARRAY['sCBRBrokeragePerc', 'sCBRBrokeragePerc1', 'sCBRBrokeragePerc2', 'sCBRBrokeragePerc3'];
+  v_clients int := 0;
+  v_code varchar;
+  c record;
+  e varchar;
+BEGIN
+  FOR c IN SELECT clientcode FROM zensatro.vw_cm_client_details
+            WHERE firmname = v_firm AND branchcode LIKE v_branch || '%'
+              AND (v_famfrom = '' OR familycode BETWEEN v_famfrom AND v_famto)
+              AND (v_clfrom = '' OR clientcode BETWEEN v_clfrom AND v_clto) LOOP
+    v_clients := v_clients + 1;
+    FOREACH e IN ARRAY v_exchanges LOOP
+      FOR n IN 1..4 LOOP
+        v_code := zensatro.fn_svlvalue(iclist, v_codes[n]);
+        CONTINUE WHEN v_code = '';
+        UPDATE zensatro.zensatro_t_commission_subbroker_hist SET dvalidto = v_old
+         WHERE firm_id = v_firm AND client_code = c.clientcode AND exchange_code = e AND broker_level = n
+           AND dvalidto IS NULL;
+        INSERT INTO zensatro.zensatro_t_commission_subbroker_hist (firm_id, client_code, exchange_code, broker_level,
+            client_sub_broker, njobbing, ndelivery, nfutures, noptions, nslbm, nmaxbrokerage, dvalidfrom, corigin, cuserid)
+        VALUES (v_firm, c.clientcode, e, n, v_code,
+            nullif(zensatro.fn_svlvalue(iclist, 'sJbBrok' || n), '')::numeric,
+            nullif(zensatro.fn_svlvalue(iclist, 'sDlBrok' || n), '')::numeric,
+            nullif(zensatro.fn_svlvalue(iclist, 'sFbBrok' || n), '')::numeric,
+            nullif(zensatro.fn_svlvalue(iclist, 'sOpBrok' || n), '')::numeric,
+            nullif(zensatro.fn_svlvalue(iclist, 'sBrok' || n || 'SLBM'), '')::numeric,
+            nullif(zensatro.fn_svlvalue(iclist, 'sCBRMaxBrok' || n), '')::numeric, v_new, v_origin, icuser);
+      END LOOP;
+    END LOOP;
+  END LOOP;
+  IF v_clients = 0 THEN
+    oresult := '01No client of firm ' || v_firm || ' in the range given';
+  ELSE
+    oresult := '99Sub brokerage structure transmitted for ' || v_clients || ' client(s)';
+  END IF;
+END $$;

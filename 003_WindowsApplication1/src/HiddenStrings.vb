@@ -66,6 +66,9 @@ Namespace Global
         Public Function gctext(ByVal n As Integer) As String
             Return StringTable.GetString(n)
         End Function
+        Public Function gnc(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
         Public Function DecodeString(ByVal n As Integer) As String
             Return StringTable.GetString(n)
         End Function

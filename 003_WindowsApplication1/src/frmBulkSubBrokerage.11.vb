@@ -124,12 +124,12 @@ Partial Public Class frmBulkSubBrokerage
             If ans = vbYes Then
                 Dim strexcodes As New ArrayList
                 Dim strmsgreturn As String
-                ' Collects the exchanges whose CheckBox cell is 1 as a comma list with a trailing
+                ' Collects the exchanges whose Client cell is 1 as a comma list with a trailing
                 ' comma, e.g. two rows A and B give "A,B,". If none are ticked, an empty list is
                 ' sent.
                 For jcnt As Integer = 0 To grVwExchange.RowCount - 1
-                    If grVwExchange.GetRowCellValue(jcnt, "CheckBox") = 1 Then
-                        strexchangelist = strexchangelist & grVwExchange.GetRowCellValue(jcnt, "ExchangeCode").ToString.Trim & ","
+                    If grVwExchange.GetRowCellValue(jcnt, "Client") = 1 Then
+                        strexchangelist = strexchangelist & grVwExchange.GetRowCellValue(jcnt, "exchange_code").ToString.Trim & ","
                     End If
                 Next
 

@@ -92,6 +92,7 @@ Partial Public Class frmBulkSubBrokerage
                 leldfirmname.Focus()
                 Exit Sub
             End If
+            dat = New OpenFileDialog
             If dat.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 OpenFile = dat.FileName
                 If dat.FileName = "" Then Exit Sub

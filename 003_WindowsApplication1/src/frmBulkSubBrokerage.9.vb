@@ -132,7 +132,7 @@ Partial Public Class frmBulkSubBrokerage
                             " '" & ctxtFamilyCodeTo.Text.Replace("'", "''") & "' "
         End If
 
-        strSql = " AND BranchCode Like '" & ccboBranch.Text.Replace("%", "_").Replace("'", "''") & "%' AND firmname" & leldfirmname.EditValue & ""
+        strSql = " AND BranchCode Like '" & ccboBranch.Text.Replace("%", "_").Replace("'", "''") & "%' AND firmname = '" & Replace(leldfirmname.EditValue & "", "'", "''") & "'"
 
         If gEncryptSearch = EncryptSearchMode.Encrypted Then
             strSql += EncRowsSql("", "")
@@ -190,7 +190,7 @@ Partial Public Class frmBulkSubBrokerage
 
                 strClientCodeField += " SELECT DISTINCT clientcode FROM vw_cm_client_details " & " Where clientcode is not null "
                 strClientCodeField += COMP_CLAU
-                strClientCodeField = strClientCodeField & " and firmname" & leldfirmname.EditValue & ""
+                strClientCodeField = strClientCodeField & " and firmname = '" & Replace(leldfirmname.EditValue & "", "'", "''") & "'"
 
 
                 strClientCodeField += " AND BranchCode Like '" & ccboBranch.Text.Replace("%", "_").Replace("'", "''") & "%'"

@@ -129,19 +129,6 @@ Partial Public Class frmMenu
         mnuFatcaPoaGurImport.Enabled = False
     End Sub
 
-    Private Sub mnuSubBrokVariation_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSubBrokVariation.ItemClick
-        Dim lcMenuName As String = "SUBBROKVARIATION"
-        Dim lcSpecname As String = ""
-
-        If Not Checkrole(lcMenuName, lcSpecname) Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        frmBulkSubBrokerage.MdiParent = Me
-        frmBulkSubBrokerage.Show()
-        mnuSubBrokVariation.Enabled = False
-    End Sub
-
     Private Sub mnuUploadDocuments_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUploadDocuments.ItemClick
         ' frmUploadDocuments is shared with the modification-document item. The option and the
         ' caption are both reassigned on every launch, so the title matches the item used last.

@@ -192,4 +192,17 @@ Partial Public Class frmMenu
         frmBrokVariation.Show()
         mnuBrokVariation.Enabled = False
     End Sub
+
+    Private Sub mnuSubBrokVariation_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSubBrokVariation.ItemClick
+        Dim lcMenuName As String = "SUBBROKVARIATION"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        MainformDisplay()
+        frmBulkSubBrokerage.MdiParent = Me
+        frmBulkSubBrokerage.Show()
+        mnuSubBrokVariation.Enabled = False
+    End Sub
 End Class

@@ -16,8 +16,8 @@ Namespace Common
             Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, pcPrefix & "_" & Date.Now.ToString("yyyyMMdd") & ".log")
         End Function
 
-        Public Shared Sub WriteLog(ByVal pCategory As LogCategory, ByVal pcMessage As String)
-            WriteLine("CCMLog", pCategory.ToString(), pcMessage)
+        Public Shared Sub WriteLog(ByVal Category As LogCategory, ByVal Message As String)
+            WriteLine("CCMLog", Category.ToString(), Message)
         End Sub
 
         ''' <summary>Lines of the data migration (client import) go to their own file.</summary>
