@@ -3,7 +3,7 @@
 ' name: the firm, branch, family and client range with the buttons, the exchange and client grids (each with the check
 ' column "Client" that the save and the select-all boxes read), the four sub-broker slots, the dates and L&D codes; and
 ' the bulk import page with its firm, buttons and main grid. Captions, sizes and pictures were in the lost designer code:
-' the buttons take the captions their Ctrl shortcuts name, the rest stay unset.
+' the buttons, tabs and the labels whose names say what they show take captions from those names, the rest stay unset.
 Partial Class frmBulkSubBrokerage
 
     <System.Diagnostics.DebuggerStepThrough()>
@@ -816,6 +816,21 @@ Partial Class frmBulkSubBrokerage
         Me.cmdsave.Text = "&Save"
         Me.cmdImportClientList.Text = "&Import"
         Me.cmdexit.Text = "E&xit"
+        ' and the others the captions their names and messages give.
+        Me.btnTransmitInLD.Text = "Transmit in LD"
+        Me.btnBulkSelectFile.Text = "Select File"
+        Me.btnBulkImportFile.Text = "Import File"
+        Me.btnBulkExit.Text = "Exit"
+        Me.XtraTabPage1.Text = "Sub Brokerage"
+        Me.XtraTabPage2.Text = "Import Bulk Ledger"
+        Me.lblldfirmname.Text = "Firm Name"
+        Me.lblFirm.Text = "Firm"
+        Me.lblFromClient.Text = "From Client"
+        Me.lblToClient.Text = "To Client"
+        Me.lblldsubcode1.Text = "Sub Broker 1"
+        Me.lblldsubcode2.Text = "Sub Broker 2"
+        Me.lblldsubcode3.Text = "Sub Broker 3"
+        Me.lblldsubcode4.Text = "Sub Broker 4"
         ' The tool and status bars.
         Me.BarManager1.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.BarMainMenu, Me.Bar3})
         Me.BarManager1.DockControls.Add(Me.barDockControlTop)

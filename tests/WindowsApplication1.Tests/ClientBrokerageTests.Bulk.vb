@@ -8,8 +8,8 @@ Partial Public Class ClientBrokerageTests
 
     ''' <summary>
     ''' The screen opens on the authorised customers; a firm brings its branches and exchanges, Refresh lists the branch's
-    ''' clients, a client list file ticks its clients, Save with no client ticked is refused, and after Edit a sub-broker's
-    ''' shares for the ticked exchange are transmitted, kept for each client of the branch.
+    ''' clients, a client list file ticks its clients, Save with no client ticked or with shares over 100 is refused, and after
+    ''' Edit a sub-broker's shares for the ticked exchange are transmitted, kept for each client of the branch.
     ''' </summary>
     <Fact>
     Public Sub BulkSubBrokerageTransmitsASubBrokersSharesForTheBranchsClients()
@@ -60,6 +60,11 @@ Partial Public Class ClientBrokerageTests
                     Field(Of TextEdit)(screen, "ntxt" & share & slot).Text = If(slot = 1, If(share = "delivery", "30", "40"), "0")
                 Next
             Next
+            ' The four sub-brokers' shares of a kind add up to 100 at most.
+            Field(Of TextEdit)(screen, "ntxtjobbing2").Text = "70"
+            shown = OtherMastersTests.Doing(Sub() Field(Of SimpleButton)(screen, "cmdsave").PerformClick())
+            Assert.Equal({"Sum of Brokerage percentage fo all four  Sub broker cannot be higher than hundred (100)"}, shown)
+            Field(Of TextEdit)(screen, "ntxtjobbing2").Text = "0"
             shown = OtherMastersTests.Doing(Sub() Field(Of SimpleButton)(screen, "cmdsave").PerformClick())
             Assert.Equal({"Confirm to transmit the Sub Brokerage Structure", "Sub brokerage structure transmitted for 3 client(s)"}, shown)
             Dim kept = OtherMastersTests.Rows("select client_code, client_sub_broker, njobbing, ndelivery from zensatro_t_commission_subbroker_hist where firm_id = 'F01' and exchange_code = 'BSE' and broker_level = 1 and dvalidto is null order by client_code")
