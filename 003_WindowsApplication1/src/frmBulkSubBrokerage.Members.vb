@@ -207,18 +207,17 @@ Partial Public Class frmBulkSubBrokerage
         End Sub
     End Class
     ' The sub-broker code check of the code boxes: the code (or, for ALL, RE ALL, EX ALL and SB, the codes they stand for)
-    ' is one of BROKERTABLE's.
+    ' is one of BROKERTABLE's; the typed code is looked for among the codes read, not put into the SQL.
     Private Function validatecontrol(ByVal pcKind As String, ByVal pcValue As String, ByVal pcCondition As String, ByVal pcOther As String) As Boolean
-        Dim lcSql = "SELECT sub_code FROM brokertable WHERE " & If(pcCondition = "", "sub_code = '" & Replace(pcValue, "'", "''") & "'", "1 = 1 " & pcCondition)
-        Dim dt = Generalmodule.GetDataTable(lcSql)
-        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then Return True
+        Dim dt = Generalmodule.GetDataTable("SELECT sub_code FROM brokertable WHERE 1 = 1 " & pcCondition)
+        If dt IsNot Nothing AndAlso dt.Rows.Cast(Of DataRow)().Any(Function(r) pcCondition <> "" OrElse CStr(r(0)).Trim() = pcValue.Trim()) Then Return True
         XtraMessageBox.Show(SM_CHECK_SUBBROKER, pcKind & " " & Me.Text)
         Return False
     End Function
     ' The L&D brokerage code checks of the segment boxes: a code of the CCM brokerage master passes for each side.
     Private Function BrokerageCodeExists(ByVal pcCode As String) As Boolean
-        Dim dt = Generalmodule.GetDataTable("SELECT cbrokcode FROM tblccmbrokmast WHERE cbrokcode = '" & Replace(pcCode, "'", "''") & "'")
-        Return dt IsNot Nothing AndAlso dt.Rows.Count > 0
+        Dim dt = Generalmodule.GetDataTable("SELECT cbrokcode FROM tblccmbrokmast")
+        Return dt IsNot Nothing AndAlso dt.Rows.Cast(Of DataRow)().Any(Function(r) CStr(r(0)).Trim() = pcCode.Trim())
     End Function
     Private Function getValidateValue(ByVal pcExchange As String, ByVal pcCode As String, ByVal pcEncrypted As String, ByVal pcOther As String) As Boolean
         Dim found = BrokerageCodeExists(pcCode)
