@@ -110,6 +110,10 @@ CREATE TABLE zensatro.tblldclsegment (ncommonclientnumber numeric, cexchange var
     cstatus varchar(10));
 CREATE TABLE zensatro.tblldclbrokerage (ncommonclientnumber numeric, cexchange varchar(20), cbrokeragecode varchar(20));
 CREATE TABLE zensatro.tblclmultifirm (ncommonclientnumber numeric, cfirmname varchar(100), cclientcode varchar(20));
+-- The L&D tab's delivery (D), turnover (T), extra charge (E) and carry forward (C) brokerage rows, under its grids'
+-- fields: exchange, book type, brokerage or charge code, valid upto, group code.
+CREATE TABLE zensatro.tblldclbrokcharges (ncommonclientnumber numeric, ckind varchar(1), cexchcode varchar(20),
+    cbooktype varchar(20), brokcode varchar(20), dvalidupto date, cgroupcode varchar(20));
 
 -- New adds a client under the next common client number, unless its code is another client's; Mod changes the
 -- client of that code. Answers "99" and a message when done, else "01" and the refusal.
@@ -118,7 +122,8 @@ CREATE PROCEDURE zensatro.sp_saveclientmaster(OUT oresult varchar, icmode varcha
     icmobile varchar, icemail varchar, ickraapplno varchar, icipvempcode varchar, icplaceofbirth varchar,
     ictaxpayerid varchar, icfirmnumber varchar, icbranchcode varchar, icfamilycode varchar,
     icowncode varchar, icterminalid varchar, iccdslbranch varchar, iccdslboid varchar, icnsdlbranch varchar,
-    icuser varchar, icsegments varchar, icbrokerage varchar, icfirms varchar)
+    icuser varchar, icsegments varchar, icbrokerage varchar, icfirms varchar, icdelivery varchar,
+    icturnover varchar, icextra varchar, iccarryforward varchar)
 LANGUAGE plpgsql SECURITY DEFINER AS $$
 DECLARE
   n numeric;
@@ -159,6 +164,12 @@ BEGIN
   INSERT INTO zensatro.tblclmultifirm (ncommonclientnumber, cfirmname, cclientcode)
     SELECT n, split_part(r, E'\t', 1), split_part(r, E'\t', 2)
     FROM unnest(string_to_array(icfirms, E'\n')) r WHERE replace(r, E'\t', '') <> '';
+  DELETE FROM zensatro.tblldclbrokcharges WHERE ncommonclientnumber = n;
+  INSERT INTO zensatro.tblldclbrokcharges (ncommonclientnumber, ckind, cexchcode, cbooktype, brokcode, dvalidupto, cgroupcode)
+    SELECT n, g.k, split_part(r, E'\t', 1), split_part(r, E'\t', 2), split_part(r, E'\t', 3),
+           nullif(split_part(r, E'\t', 4), '')::date, split_part(r, E'\t', 5)
+    FROM (VALUES ('D', icdelivery), ('T', icturnover), ('E', icextra), ('C', iccarryforward)) g(k, rs),
+         unnest(string_to_array(g.rs, E'\n')) r WHERE replace(r, E'\t', '') <> '';
   oresult := '99Client ' || icclientcode || ' Saved Successfully';
 END $$;
 
@@ -176,6 +187,7 @@ BEGIN
   DELETE FROM zensatro.tblldclsegment WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblldclbrokerage WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblclmultifirm WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblldclbrokcharges WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblclmast WHERE ncommonclientnumber = n;
   oresult := '99Client ' || icclientcode || ' Deleted Successfully';
 END $$;
@@ -203,6 +215,9 @@ END $$;
 -- columns.
 CREATE PROCEDURE zensatro.sp_clientmastergrids(OUT oresult varchar, icclientcode varchar)
 LANGUAGE plpgsql AS $$
+DECLARE
+  k varchar;
+  t varchar;
 BEGIN
   DROP TABLE IF EXISTS tt_clientsegment, tt_clientbrokerage, tt_clientmultifirm;
   CREATE TEMP TABLE tt_clientsegment ON COMMIT DROP AS
@@ -217,5 +232,14 @@ BEGIN
     SELECT f.cfirmname AS "LD_FIRMNAME", f.cclientcode AS "CTXTMFBROKERCODE"
     FROM zensatro.tblclmultifirm f JOIN zensatro.tblclmast m ON m.ncommonclientnumber = f.ncommonclientnumber
     WHERE m.cclientcode = icclientcode ORDER BY f.ctid;
+  -- The brokerage and charge grids, a table each: tt_clientdelivery, tt_clientturnover, tt_clientextra, tt_clientcarryforward.
+  FOR k, t IN SELECT * FROM (VALUES ('D', 'delivery'), ('T', 'turnover'), ('E', 'extra'), ('C', 'carryforward')) g LOOP
+    EXECUTE format('DROP TABLE IF EXISTS tt_client%s', t);
+    EXECUTE format('CREATE TEMP TABLE tt_client%s ON COMMIT DROP AS
+      SELECT c.cexchcode AS "CEXCHCODE", c.cbooktype AS "CBOOKTYPE", c.brokcode AS "BROKCODE",
+             c.dvalidupto AS "DVALIDUPTO", c.cgroupcode AS "CGROUPCODE"
+      FROM zensatro.tblldclbrokcharges c JOIN zensatro.tblclmast m ON m.ncommonclientnumber = c.ncommonclientnumber
+      WHERE m.cclientcode = %L AND c.ckind = %L ORDER BY c.ctid', t, icclientcode, k);
+  END LOOP;
   oresult := '99';
 END $$;

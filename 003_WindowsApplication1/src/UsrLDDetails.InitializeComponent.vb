@@ -2090,6 +2090,7 @@ Partial Class UsrLDDetails
         Me.grconlddeliverybrokerage.MainView = Me.grvwlddeliverybrokerage
         Me.grconldturnoverbrokerage.MainView = Me.grvwldturnoverbrokerage
         Me.grconldextrabrokerage.MainView = Me.grvwextrabrokerage
+        Me.grconldcarryforwardbrokerage.MainView = Me.grvwldcarryforbrokerage
         Me.grconldnmguardian.MainView = Me.grvwldnmguardian
     End Sub
 

@@ -160,8 +160,9 @@ Public Class ClientMasterTests
         Return Enumerable.Range(0, shown.RowCount).Select(Function(r) String.Join("/", fields.Select(Function(f) shown.GetRowCellValue(r, f)))).ToArray()
     End Function
 
-    ''' <summary>Ctrl+N, the client code and fields on each tab (general, KRA, FATCA, L&amp;D with two segments and a
-    ''' brokerage scheme, CDSL, NSDL, two other firms on the multi-firm tab), Ctrl+S: the messages shown.</summary>
+    ''' <summary>Ctrl+N, the client code and fields on each tab (general, KRA, FATCA, L&amp;D with two segments, a
+    ''' jobbing, delivery, turnover, extra charge and carry forward brokerage, CDSL, NSDL, two other firms on the
+    ''' multi-firm tab), Ctrl+S: the messages shown.</summary>
     Private Shared Function EnterNewClient(screen As Form, code As String) As List(Of String)
         Press(screen, Keys.Control Or Keys.N)
         Member(Of Control)(screen, "ctxtClientCode").Text = code
@@ -179,13 +180,19 @@ Public Class ClientMasterTests
         AddRow(screen, "loUsrLDDetails", "grVwldsegmentinformation", "Exchange", "NSE", "Segment", "CAPITAL MARKET", "Status", "A")
         AddRow(screen, "loUsrLDDetails", "grVwldsegmentinformation", "Exchange", "BSE", "Segment", "DERIVATIVES", "Status", "A")
         AddRow(screen, "loUsrLDDetails", "grvwldjobbingbrokerage", "vc_exchange", "NSE", "CJOBBINGBROKCODE", "JB22")
+        AddRow(screen, "loUsrLDDetails", "grvwlddeliverybrokerage", "CEXCHCODE", "NSE", "CBOOKTYPE", "N", "BROKCODE", "DL22", "DVALIDUPTO", "2030-03-31")
+        AddRow(screen, "loUsrLDDetails", "grvwldturnoverbrokerage", "CEXCHCODE", "BSE", "CBOOKTYPE", "N", "BROKCODE", "TO22")
+        AddRow(screen, "loUsrLDDetails", "grvwextrabrokerage", "CEXCHCODE", "NSE", "CBOOKTYPE", "D", "BROKCODE", "EX22")
+        AddRow(screen, "loUsrLDDetails", "grvwldcarryforbrokerage", "CEXCHCODE", "NSE", "CBOOKTYPE", "F", "BROKCODE", "CF22", "CGROUPCODE", "G1")
         AddRow(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "F22", "CTXTMFBROKERCODE", code)
         AddRow(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "F23", "CTXTMFBROKERCODE", code & "B")
         Return Press(screen, Keys.Control Or Keys.S)
     End Function
 
-    ''' <summary>Deletes this class's clients (codes T22...) from the client tables, which other classes' reports read.</summary>
+    ''' <summary>Deletes this class's clients (codes T22...) from the client tables, which other classes' reports read,
+    ''' through an HO login of its own (a Branch login's test ends without one).</summary>
     Private Shared Sub DeleteTestClients()
+        LogIn()
         Dim execute = Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
         For Each table In {"tblcldetails", "tblldcldetails", "tblcdslcldetails", "tblnsdlcldetails", "tblclmast"}
             execute.Invoke(Nothing, {"delete from " & table & " where ncommonclientnumber in (select ncommonclientnumber from tblclmast where cclientcode like 'T22%')"})
@@ -193,7 +200,7 @@ Public Class ClientMasterTests
     End Sub
 
     ''' <summary>A new client entered on every tab is saved (Ctrl+N, Ctrl+S), and found again through the client
-    ''' browse list (Ctrl+E), which shows it on every tab, its segment, brokerage and multi-firm grids' rows too.</summary>
+    ''' browse list (Ctrl+E), which shows it on every tab, its segment, brokerage, charge and multi-firm grids' rows too.</summary>
     <Fact>
     Public Sub NewClientIsSavedAndFoundAgain()
         LogIn()
@@ -216,6 +223,11 @@ Public Class ClientMasterTests
             Assert.Equal("NB22", Field(screen, "loUsrNSDLDetails", "ctxtnsdlbranch").Text)
             Assert.Equal({"NSE/CAPITAL MARKET/A", "BSE/DERIVATIVES/A"}, Rows(screen, "loUsrLDDetails", "grVwldsegmentinformation", "Exchange", "Segment", "Status"))
             Assert.Equal({"NSE/JB22"}, Rows(screen, "loUsrLDDetails", "grvwldjobbingbrokerage", "vc_exchange", "CJOBBINGBROKCODE"))
+            Assert.Equal({"NSE/N/DL22"}, Rows(screen, "loUsrLDDetails", "grvwlddeliverybrokerage", "CEXCHCODE", "CBOOKTYPE", "BROKCODE"))
+            Assert.Equal(New Date(2030, 3, 31), Grid(screen, "loUsrLDDetails", "grvwlddeliverybrokerage").GetRowCellValue(0, "DVALIDUPTO"))
+            Assert.Equal({"BSE/N/TO22"}, Rows(screen, "loUsrLDDetails", "grvwldturnoverbrokerage", "CEXCHCODE", "CBOOKTYPE", "BROKCODE"))
+            Assert.Equal({"NSE/D/EX22"}, Rows(screen, "loUsrLDDetails", "grvwextrabrokerage", "CEXCHCODE", "CBOOKTYPE", "BROKCODE"))
+            Assert.Equal({"NSE/F/CF22/G1"}, Rows(screen, "loUsrLDDetails", "grvwldcarryforbrokerage", "CEXCHCODE", "CBOOKTYPE", "BROKCODE", "CGROUPCODE"))
             Assert.Equal({"F22/T22NEW", "F23/T22NEWB"}, Rows(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "CTXTMFBROKERCODE"))
             ' Escape leaves the client and empties its grids.
             Press(screen, Keys.Escape)
@@ -418,13 +430,13 @@ Public Class ClientMasterTests
                     Assert.Equal({"Client T22BR Saved Successfully"}, EnterNewClient(screen, "T22BR"))
                     Press(screen, Keys.Control Or Keys.E, "T22BR")
                     Assert.Equal({"F22/T22BR", "F23/T22BRB"}, Rows(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "CTXTMFBROKERCODE"))
+                    Assert.Equal({"NSE/N/DL22"}, Rows(screen, "loUsrLDDetails", "grvwlddeliverybrokerage", "CEXCHCODE", "CBOOKTYPE", "BROKCODE"))
                 Finally
                     Close(screen, menu)
                 End Try
             Finally
                 If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
                 loginType.SetValue(Nothing, 0)
-                LogIn()
                 DeleteTestClients()
             End Try
         End Using
