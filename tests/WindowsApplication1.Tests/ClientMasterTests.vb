@@ -333,6 +333,9 @@ Public Class ClientMasterTests
             Finally
                 OtherMastersTests.Doing(Sub() Toolbar(screen, "Exit"))
                 Close(Nothing, menu)
+                ' The account's address as seeded, for the next run.
+                Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
+                    Invoke(Nothing, {"update tblnsdlmigration set cimp_values13 = '4 PARK STREET' where cimp_values4 = '10000002'"})
             End Try
             Assert.False(screen.Visible)
         End Using
