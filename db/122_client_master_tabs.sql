@@ -59,3 +59,34 @@ CREATE TABLE zensatro.branchinfo (branchcode varchar(20), branchname varchar(100
 INSERT INTO zensatro.branchinfo (branchcode, branchname) VALUES ('B22', 'PUNE CAMP');
 CREATE TABLE zensatro.franchisee_details (franchisee_code varchar(20), franchisee_name varchar(100));
 INSERT INTO zensatro.franchisee_details (franchisee_code, franchisee_name) VALUES ('F22', 'FRANCHISE ONE');
+
+-- The other program's lists the KRA tab's first holder's look-ups read (UsrKRADetails.3): nationality, occupation
+-- (whose names the occupation check, UsrKRADetails.16, copies to the L&D, CDSL and NSDL tabs), PAN category, and
+-- whether a PAN copy is attached or the holder exempted (the values UsrKRADetails.15 checks).
+CREATE TABLE zensatro.ln_nationality (lnatcode varchar(10), lnatname varchar(60));
+INSERT INTO zensatro.ln_nationality (lnatcode, lnatname) VALUES ('01', 'INDIAN'), ('02', 'OTHERS');
+CREATE TABLE zensatro.ln_occupation (locccode varchar(10), occname varchar(60));
+INSERT INTO zensatro.ln_occupation (locccode, occname) VALUES
+  ('01', 'BUSINESSMAN'), ('02', 'SERVICE'), ('03', 'PROFESSIONAL'), ('04', 'AGRICULTURE'), ('05', 'RETIRED'),
+  ('06', 'HOUSEWIFE'), ('07', 'STUDENT'), ('08', 'OTHERS');
+CREATE TABLE zensatro.ln_pan_category (lpctype varchar(10), lpcname varchar(60));
+INSERT INTO zensatro.ln_pan_category (lpctype, lpcname) VALUES ('01', 'SIKKIM RESIDENT'), ('02', 'CENTRAL GOVERNMENT');
+CREATE TABLE zensatro.ln_pan_copy_attached (lic_type varchar(10));
+INSERT INTO zensatro.ln_pan_copy_attached (lic_type) VALUES ('Yes'), ('No');
+CREATE TABLE zensatro.ln_pan_received_exempted (lpr_type varchar(10));
+INSERT INTO zensatro.ln_pan_received_exempted (lpr_type) VALUES ('Default'), ('Yes'), ('No');
+
+-- The other program's address tree the CDSL tab's pin code check (UsrCDSLDetails.10) reads: a pin code's city
+-- (LONG_NAME) and state code (FOUR_DIGIT_CODE).
+CREATE TABLE zensatro.main_address (menu_kod varchar(20), level1_id varchar(20), level2_id varchar(20),
+    level3_id varchar(20), two_digit_code varchar(10), long_name varchar(60), four_digit_code varchar(10));
+INSERT INTO zensatro.main_address (menu_kod, level1_id, level2_id, level3_id, two_digit_code, long_name, four_digit_code) VALUES
+  ('QUESTDF', 'STATE', 'CITY', 'PINCODE', '411001', 'PUNE', 'MH'),
+  ('QUESTDF', 'STATE', 'CITY', 'PINCODE', '560001', 'BANGALORE', 'KA');
+
+-- The PAN check's (generalmodule.pancheckwithAPI) status and return code descriptions: the status of a verified PAN
+-- it lists, the reason of a failed check it shows.
+CREATE TABLE zensatro.tblpanstatuscode (cstatuscode varchar(10), cdescription varchar(100));
+INSERT INTO zensatro.tblpanstatuscode (cstatuscode, cdescription) VALUES ('E', 'EXISTING AND VALID'), ('X', 'MARKED AS DEACTIVATED');
+CREATE TABLE zensatro.tblpanreturncode (creturncode varchar(10), cdescription varchar(100));
+INSERT INTO zensatro.tblpanreturncode (creturncode, cdescription) VALUES ('1', 'SUCCESS'), ('3', 'NOT PRESENT IN INCOME TAX DEPARTMENT');

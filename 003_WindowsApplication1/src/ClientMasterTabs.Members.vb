@@ -98,3 +98,102 @@ Friend NotInheritable Class Common_Function
         CatchOperations(ex, frm)
     End Sub
 End Class
+
+''' <summary>The other program's look-up settings that the KRA tab's first holder's look-ups (UsrKRADetails.3) pass:
+''' its queries go unencrypted (gblnIsUserNameEncrypted 0) over this program's own connection.</summary>
+Friend Module ClientMasterKraLookups
+    Friend gblnIsUserNameEncrypted As Integer
+    Friend gblFormatProviderName As Single
+    Friend gblUsername As String = ""
+    Friend gblPassword As String = ""
+    Friend gblConstr As String() = {""}
+
+    ''' <summary>The query's rows through this program's LD_DataTable; a query that fails gives its error in pcCodeList and no rows.</summary>
+    Friend Function getLookupDataView(ByVal pcSql As String, ByVal pcUser As String, ByVal pcPassword As String, ByVal pcConnect As String, ByRef pcCodeList As String, ByVal pnEncrypted As Integer) As DataTable
+        Return clsCore.GetDataTable(pcSql, pcUser, pcPassword, pcConnect, pcCodeList, pnEncrypted)
+    End Function
+End Module
+
+''' <summary>The other program's KRA module, whose main screen the KRA tab's occupation check (UsrKRADetails.16) copies
+''' the confirmed occupation from: here the open client master, its confirmed occupation the one the first holder's
+''' occupation look-up shows.</summary>
+Friend Module ModKRA
+    Friend ReadOnly Property frmKRAMain As KraMainScreen
+        Get
+            Return New KraMainScreen(gfrmClientMaster)
+        End Get
+    End Property
+End Module
+
+''' <summary>The client master as the KRA module's main screen: its account type and the L&amp;D, CDSL and NSDL tabs,
+''' and the first holder's occupation as the KRA tab shows it.</summary>
+Friend NotInheritable Class KraMainScreen
+    Private ReadOnly moForm As FrmClientMaster_New
+
+    Friend Sub New(ByVal poForm As FrmClientMaster_New)
+        moForm = poForm
+    End Sub
+
+    Friend ReadOnly Property strOccupation As String
+        Get
+            Return moForm.loUsrKRADetails.lefhkraoccupation.Text.Trim()
+        End Get
+    End Property
+
+    Friend ReadOnly Property leAcType As DevExpress.XtraEditors.LookUpEdit
+        Get
+            Return moForm.leAcType
+        End Get
+    End Property
+
+    Friend ReadOnly Property loUsrLDDetails As UsrLDDetails
+        Get
+            Return moForm.loUsrLDDetails
+        End Get
+    End Property
+
+    Friend ReadOnly Property loUsrCDSLDetails As UsrCDSLDetails
+        Get
+            Return moForm.loUsrCDSLDetails
+        End Get
+    End Property
+
+    Friend ReadOnly Property loUsrNSDLDetails As UsrNSDLDetails
+        Get
+            Return moForm.loUsrNSDLDetails
+        End Get
+    End Property
+End Class
+
+''' <summary>The other program's service screen that the CDSL tab's pin code check (UsrCDSLDetails.10) asks: its
+''' passport's process is the signed-in session, its queries go unencrypted (lcencryptionenable 0) through this
+''' program's LD_DataTable, and its errors to this program's error handler.</summary>
+Friend NotInheritable Class frmCCMService
+    Friend Shared lcencryptionenable As Integer
+    Friend Shared token As Single
+
+    Friend Shared ReadOnly Property objPassport As CCMServicePassport
+        Get
+            Return New CCMServicePassport()
+        End Get
+    End Property
+
+    ''' <summary>The query's rows; a query that fails gives no rows (the error handler has shown its error).</summary>
+    Friend Shared Function CreateDatatable(ByVal pcSql As String, ByVal pnEncrypt As Integer) As DataTable
+        Dim lcErr As String = ""
+        Return If(LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), lcErr), New DataTable)
+    End Function
+
+    Friend Shared Sub Catchmessage(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+End Class
+
+''' <summary>The service screen's passport: its process id is the signed-in user's, blank before a login.</summary>
+Friend NotInheritable Class CCMServicePassport
+    Friend ReadOnly Property sprocessid As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+End Class

@@ -254,4 +254,104 @@ Partial Public Class ClientMasterTests
             Close(screen, menu)
         End Try
     End Sub
+
+    ''' <summary>Shows a tab of the client master as the user does (its controls' look-ups fill as they come up).</summary>
+    Private Shared Sub ShowTab(screen As Form, page As String)
+        LoginTests.Answering(Sub()
+                                 Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "TabControl").SelectedTabPage = Member(Of DevExpress.XtraTab.XtraTabPage)(screen, page)
+                                 Application.DoEvents()
+                             End Sub)
+    End Sub
+
+    ''' <summary>Leaves a box as the user does (its Validating, then its Validated), giving the messages shown.</summary>
+    Private Shared Function Leave(box As Control) As List(Of String)
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Return OtherMastersTests.Doing(Sub()
+                                           Dim e As New System.ComponentModel.CancelEventArgs()
+                                           GetType(Control).GetMethod("OnValidating", flags).Invoke(box, {e})
+                                           If Not e.Cancel Then GetType(Control).GetMethod("OnValidated", flags).Invoke(box, {EventArgs.Empty})
+                                       End Sub)
+    End Function
+
+    ''' <summary>The KRA tab's first holder's look-ups (UsrKRADetails.3) list their lists as the tab comes up: the
+    ''' occupation and nationality show the name and keep the code, the PAN copy and exemption lists their values. The
+    ''' occupation chosen is copied, as the user leaves it (UsrKRADetails.16), to the L&amp;D, CDSL and NSDL tabs that
+    ''' the account type names, each in its own terms; only agriculture frees the other-occupation box.</summary>
+    <Fact>
+    Public Sub KraTabLooksUpItsListsAndCopiesTheOccupation()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            ShowTab(screen, "tbpgkradetails")
+            Dim occupation = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkraoccupation")
+            Assert.Equal(8, CType(occupation.Properties.DataSource, DataView).Count)
+            Assert.Equal(("occname", "locccode"), (occupation.Properties.DisplayMember, occupation.Properties.ValueMember))
+            Dim nationality = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkranationality")
+            nationality.EditValue = "01"
+            Assert.Equal("INDIAN", nationality.Text)
+            Assert.Equal({"Yes", "No"}, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapancopyattached").Properties.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("lic_type"))))
+            Assert.Equal(3, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapanexempted").Properties.DataSource, DataView).Count)
+            Assert.Equal(2, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapancategory").Properties.DataSource, DataView).Count)
+
+            ' An account of all three kinds (L&D, CDSL and NSDL: 7) takes a businessman everywhere.
+            Dim other = Field(screen, "loUsrKRADetails", "ctxtfhkraoccupationother")
+            Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType").EditValue = 7
+            occupation.EditValue = "01"
+            Assert.Equal("BUSINESSMAN", occupation.Text)
+            Assert.Empty(Leave(occupation))
+            Dim ldOccupation = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrLDDetails", "leldoccupation")
+            Assert.Equal(("BUSINESS", False), (CStr(ldOccupation.EditValue), ldOccupation.Enabled))
+            Assert.Equal(3, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrCDSLDetails", "lecdsloccupation").EditValue))
+            Assert.Equal(5, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", "lensdloccupation").EditValue))
+            Assert.False(other.Enabled)
+            ' A CDSL account (2) takes agriculture on its CDSL tab only, and the other-occupation box is freed.
+            Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType").EditValue = 2
+            occupation.EditValue = "04"
+            Assert.Empty(Leave(occupation))
+            Assert.Equal(7, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrCDSLDetails", "lecdsloccupation").EditValue))
+            Assert.Equal("BUSINESS", CStr(ldOccupation.EditValue))
+            Assert.Equal(5, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", "lensdloccupation").EditValue))
+            Assert.True(other.Enabled)
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>The CDSL tab's pin code boxes (UsrCDSLDetails.10) look the pin up in the address tree as the user leaves
+    ''' them: a city that the pin does not have is corrected, with the pin's state; a pin unknown there, or one whose
+    ''' city is right, leaves the address as it is.</summary>
+    <Fact>
+    Public Sub CdslPinCodeGivesTheAddressItsCityAndState()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            Dim pin = Field(screen, "loUsrCDSLDetails", "ctxtcdslshpincode")
+            Dim city = Field(screen, "loUsrCDSLDetails", "ctxtcdslshcity")
+            Dim state = Field(screen, "loUsrCDSLDetails", "ctxtcdslshstate")
+            city.Text = "POONA"
+            pin.Text = "411001"
+            Assert.Empty(Leave(pin))
+            Assert.Equal(("PUNE", "MH"), (city.Text, state.Text))
+            ' The right city for its pin stays; an unknown pin changes nothing.
+            state.Text = ""
+            Assert.Empty(Leave(pin))
+            Assert.Equal(("PUNE", ""), (city.Text, state.Text))
+            pin.Text = "999999"
+            Assert.Empty(Leave(pin))
+            Assert.Equal(("PUNE", ""), (city.Text, state.Text))
+            ' The permanent address's pin gives its own boxes.
+            Dim permanentCity = Field(screen, "loUsrCDSLDetails", "ctxtcdslpermanentcity")
+            Dim permanentPin = Field(screen, "loUsrCDSLDetails", "ctxtcdslpermanentpin")
+            permanentCity.Text = "BENGALURU"
+            permanentPin.Text = "560001"
+            Assert.Empty(Leave(permanentPin))
+            Assert.Equal(("BANGALORE", "KA"), (permanentCity.Text, Field(screen, "loUsrCDSLDetails", "ctxtcdslpermanentstate").Text))
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
 End Class
