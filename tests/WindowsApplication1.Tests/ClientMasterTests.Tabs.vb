@@ -354,4 +354,104 @@ Partial Public Class ClientMasterTests
             Close(screen, menu)
         End Try
     End Sub
+
+    ''' <summary>A stand-in for the PAN service on this machine: answers each request with the text given for its body.</summary>
+    Private NotInheritable Class PanService
+        Implements IDisposable
+        Private ReadOnly moListener As New Net.HttpListener()
+        ''' <summary>Each request's body, as the PAN check posts it.</summary>
+        Public ReadOnly Requests As New Concurrent.ConcurrentQueue(Of String)
+
+        Public Sub New(prefix As String, answer As Func(Of String, String))
+            moListener.Prefixes.Add(prefix)
+            moListener.Start()
+            Dim serve As New Threading.Thread(Sub()
+                                                  Try
+                                                      Do
+                                                          Dim context = moListener.GetContext()
+                                                          Dim body As String
+                                                          Using reader As New IO.StreamReader(context.Request.InputStream)
+                                                              body = reader.ReadToEnd()
+                                                          End Using
+                                                          Requests.Enqueue(body)
+                                                          Dim bytes = Text.Encoding.ASCII.GetBytes(answer(body))
+                                                          context.Response.ContentLength64 = bytes.Length
+                                                          context.Response.OutputStream.Write(bytes, 0, bytes.Length)
+                                                          context.Response.Close()
+                                                      Loop
+                                                  Catch ex As Exception When TypeOf ex Is Net.HttpListenerException OrElse TypeOf ex Is ObjectDisposedException OrElse TypeOf ex Is InvalidOperationException
+                                                  End Try
+                                              End Sub) With {.IsBackground = True}
+            serve.Start()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            moListener.Close()
+        End Sub
+    End Class
+
+    ''' <summary>The PAN check (generalmodule.pancheckwithAPI) of the open client master under the HO login, with the PAN
+    ''' service's settings given (its address, user and the password of its client certificate, panverify.pfx beside the
+    ''' program; no setting of this program gives them): it posts the user and PAN signed with the certificate, keeps the
+    ''' verified PAN's details (tblpanverifydet), says so and lists them. A PAN the service does not know shows the
+    ''' service's reason (tblpanreturncode). Then its copy of the name as per PAN into the KRA tab stops: it names
+    ''' goFrmClientMaster_New, which no file sets to the open client master.</summary>
+    <Fact>
+    Public Sub PanCheckKeepsTheVerifiedPanAndShowsItsDetails()
+        Dim general = Program.GetType("WindowsApplication1.generalmodule")
+        Dim settings = {"gcpanverifyapiurl", "gcpanverifyuserid", "gcpanverifypswd"}
+        Dim given = settings.Select(Function(s) general.GetField(s).GetValue(Nothing)).ToArray()
+        Dim pfx = IO.Path.Combine(Application.StartupPath, "panverify.pfx")
+        Dim key = IO.Path.GetTempFileName(), cert = IO.Path.GetTempFileName()
+        For Each args In {"req -x509 -newkey rsa:2048 -nodes -days 2 -subj /CN=panverify -keyout """ & key & """ -out """ & cert & """",
+                          "pkcs12 -export -passout pass:pfxpass -certpbe PBE-SHA1-3DES -keypbe PBE-SHA1-3DES -macalg sha1 -inkey """ & key & """ -in """ & cert & """ -out """ & pfx & """"}
+            Using openssl = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("openssl", args) With {.UseShellExecute = False, .RedirectStandardError = True})
+                openssl.StandardError.ReadToEnd()
+                openssl.WaitForExit()
+            End Using
+        Next
+        general.GetField("gcpanverifyapiurl").SetValue(Nothing, "http://127.0.0.1:8742/pan/verify")
+        general.GetField("gcpanverifyuserid").SetValue(Nothing, "V0001")
+        general.GetField("gcpanverifypswd").SetValue(Nothing, "pfxpass")
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Dim check = general.GetMethod("pancheckwithAPI")
+        Dim read = Function(sql As String) As DataTable
+                       Return CType(Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
+                           Invoke(Nothing, {sql, general.GetField("gcUserId").GetValue(Nothing), general.GetField("gcUserPass").GetValue(Nothing), CType(general.GetField("gcDataString").GetValue(Nothing), String())(0), ""}), DataTable)
+                   End Function
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Dim answer As String = Nothing
+            ' The PAN stand-in's port is the service tests' (8742): the check leaves its responses open, and a host takes
+            ' two open connections, so no other call of this process waits behind them.
+            Using service As New PanService("http://127.0.0.1:8742/pan/", Function(request) If(request.Contains("AQZPR2222K"), "1^AQZPR2222K^E^RAO^ASHA^K^Shri^01/01/2020^ASHA K RAO^^", "3^AQZPR3333K^^^^^^^^^"))
+                ' From the screen: it says the check is done and lists the details, having kept them.
+                shown = OtherMastersTests.Doing(Sub() answer = CStr(check.Invoke(Nothing, New Object() {"AQZPR2222K", screen, False})))
+                Assert.Equal({"PAN verification Completed , Please find details ", "PAN Verify Details"}, shown.Take(2))
+                Dim request As String = Nothing
+                Assert.True(service.Requests.TryDequeue(request))
+                Assert.StartsWith("data=V0001%5EAQZPR2222K&signature=", request)
+                Assert.EndsWith("&version=2", request)
+                Dim kept = read("select cfirstname, clastname, cnameoncard, cstatuscode from tblpanverifydet where cpannumber = 'AQZPR2222K'")
+                Assert.Equal({"ASHA", "RAO", "ASHA K RAO", "E"}, kept.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CStr(v)))
+                ' As a verification calls it, a PAN the service does not know shows the service's reason and answers no status.
+                shown = OtherMastersTests.Doing(Sub() answer = CStr(check.Invoke(Nothing, New Object() {"AQZPR3333K", screen, True})))
+                Assert.Equal({"PAN verification Failed ,NOT PRESENT IN INCOME TAX DEPARTMENT"}, shown)
+                Assert.Equal("", answer)
+            End Using
+        Finally
+            Close(screen, menu)
+            For i = 0 To settings.Length - 1
+                general.GetField(settings(i)).SetValue(Nothing, given(i))
+            Next
+            For Each f In {pfx, key, cert}
+                IO.File.Delete(f)
+            Next
+            Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
+                Invoke(Nothing, {"delete from tblpanverifydet where cpannumber like 'AQZPR%'"})
+        End Try
+    End Sub
 End Class
