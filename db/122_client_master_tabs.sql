@@ -90,3 +90,12 @@ CREATE TABLE zensatro.tblpanstatuscode (cstatuscode varchar(10), cdescription va
 INSERT INTO zensatro.tblpanstatuscode (cstatuscode, cdescription) VALUES ('E', 'EXISTING AND VALID'), ('X', 'MARKED AS DEACTIVATED');
 CREATE TABLE zensatro.tblpanreturncode (creturncode varchar(10), cdescription varchar(100));
 INSERT INTO zensatro.tblpanreturncode (creturncode, cdescription) VALUES ('1', 'SUCCESS'), ('3', 'NOT PRESENT IN INCOME TAX DEPARTMENT');
+
+-- The other program's lists the NSDL tab's state and service branch look-ups read (UsrNSDLDetails.15): the states of
+-- India (country 73), which are this program's state list, and the depository's active service branches.
+CREATE VIEW zensatro.vwcountry AS
+  SELECT 73 AS countrycode, cstate AS description, 1 AS iscompleteisactive FROM zensatro.tblstatelookup;
+CREATE TABLE zensatro.tblbridbdetails (bridbcode varchar(1), description varchar(100), isactive varchar(1));
+INSERT INTO zensatro.tblbridbdetails (bridbcode, description, isactive) VALUES
+  ('D', 'PUNE DP BRANCH', 'Y'), ('D', 'NASIK DP BRANCH', 'Y'), ('D', 'CLOSED DP BRANCH', 'N'), ('B', 'PUNE BROKING BRANCH', 'Y');
+CREATE VIEW zensatro.vwbridbdetails AS SELECT bridbcode, description, isactive FROM zensatro.tblbridbdetails;

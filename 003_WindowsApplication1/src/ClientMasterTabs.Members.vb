@@ -197,3 +197,21 @@ Friend NotInheritable Class CCMServicePassport
         End Get
     End Property
 End Class
+
+''' <summary>The other program's query engine and settings that the NSDL tab's state and service branch look-ups
+''' (UsrNSDLDetails.15) pass: its queries go unencrypted (Encryptquery 0) over this program's own connection.</summary>
+Friend Module ClientMasterNsdlLookups
+    Friend Encryptquery As Integer
+    Friend Randomval As String = ""
+    Friend ConnectionString As String = ""
+    Friend DatabaseType As String = ""
+    Friend ServiceUrls As String() = {""}
+End Module
+
+''' <summary>The other program's query engine: its data set reader is this program's LD_DataTable under the signed-in login.</summary>
+Friend NotInheritable Class LDEngine
+    ''' <summary>The query's rows; a query that fails gives its error in pcOperation and no rows.</summary>
+    Friend Shared Function FillDS(ByVal pcSql As String, ByVal pcConnect As String, ByVal pcType As String, ByVal pcUrl As String, ByRef pcOperation As String, ByVal pnEncrypt As Integer) As DataTable
+        Return clsCore.GetDataTable(pcSql, pcConnect, pcType, pcUrl, pcOperation, pnEncrypt)
+    End Function
+End Class

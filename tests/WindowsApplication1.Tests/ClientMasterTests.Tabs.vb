@@ -454,4 +454,31 @@ Partial Public Class ClientMasterTests
                 Invoke(Nothing, {"delete from tblpanverifydet where cpannumber like 'AQZPR%'"})
         End Try
     End Sub
+
+    ''' <summary>The NSDL tab's state boxes and service branch (UsrNSDLDetails.15) list the states of India and the
+    ''' depository's active service branches as the tab comes up, keeping the name; its GST number refuses a number short
+    ''' of 15 characters as the user leaves it, with its own message.</summary>
+    <Fact>
+    Public Sub NsdlTabLooksUpStatesAndBranchesAndChecksTheGstNumber()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            ShowTab(screen, "tabnsdldetails")
+            Dim names = Function(box As String) CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", box).Properties.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("description"))).OrderBy(Function(n) n).ToArray()
+            Assert.Equal({"KARNATAKA", "MAHARASHTRA"}, names("lensdlstate"))
+            Assert.Equal({"NASIK DP BRANCH", "PUNE DP BRANCH"}, names("lensdlservicebranch"))
+            Dim state = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", "lensdlstate")
+            state.EditValue = "KARNATAKA"
+            Assert.Equal("KARNATAKA", state.Text)
+            Dim gst = Field(screen, "loUsrNSDLDetails", "ctxtnsdlgstnumber")
+            gst.Text = "27AAACZ1234F1Z"
+            Assert.Equal({"Invalid GST number length!" & vbCrLf & "GST number is 15-digit alpha-numeric number"}, Leave(gst))
+            gst.Text = "27AAACZ1234F1Z5"
+            Assert.Empty(Leave(gst))
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
 End Class
