@@ -99,3 +99,7 @@ CREATE TABLE zensatro.tblbridbdetails (bridbcode varchar(1), description varchar
 INSERT INTO zensatro.tblbridbdetails (bridbcode, description, isactive) VALUES
   ('D', 'PUNE DP BRANCH', 'Y'), ('D', 'NASIK DP BRANCH', 'Y'), ('D', 'CLOSED DP BRANCH', 'N'), ('B', 'PUNE BROKING BRANCH', 'Y');
 CREATE VIEW zensatro.vwbridbdetails AS SELECT bridbcode, description, isactive FROM zensatro.tblbridbdetails;
+
+-- The L&D schemes the JV tab's scheme look-up reads (UsrJVdetails.vb): a scheme's number by its description.
+CREATE TABLE zensatro.ldscheme (njrgschemeno numeric, cscheme varchar(100));
+INSERT INTO zensatro.ldscheme (njrgschemeno, cscheme) VALUES (2201, 'MONTHLY JV SCHEME'), (2202, 'QUARTERLY JV SCHEME');

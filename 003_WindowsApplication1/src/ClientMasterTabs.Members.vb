@@ -215,3 +215,56 @@ Friend NotInheritable Class LDEngine
         Return clsCore.GetDataTable(pcSql, pcConnect, pcType, pcUrl, pcOperation, pnEncrypt)
     End Function
 End Class
+
+''' <summary>The other program's connection settings and search globals that the JV tab (UsrJVdetails.vb) passes: its
+''' queries go over this program's own connection, its messages carry the program's caption, and its F2 search's
+''' string and parameter are kept for the search window (frmCommonSearch, which reads its own).</summary>
+Friend Module ClientMasterJvGlobals
+    Friend onConStr As String = ""
+    Friend onConPsw As String = ""
+    Friend onServerpath As String() = {""}
+    Friend mcAuthImport As Boolean
+    Friend pcMsgCaption As String = "ZENSATRO"
+    Friend pcSearchString As String = ""
+    Friend pcSearchParam As String = ""
+
+    ''' <summary>The query's rows through this program's LD_DataTable; a query that fails gives its error in pcError and no rows.</summary>
+    Friend Function Get_Data_Table(ByVal pcSql As String, ByVal pcConnect As String, ByVal pcPassword As String, ByVal pcServer As String, ByRef pcError As String, ByVal poForm As Object) As DataTable
+        Return clsCore.GetDataTable(pcSql, pcConnect, pcPassword, pcServer, pcError, 0)
+    End Function
+
+    ''' <summary>The L&amp;D master screen the JV tab belongs to: the open client master.</summary>
+    Friend ReadOnly Property frmLDMaster As JvMasterScreen
+        Get
+            Return New JvMasterScreen(gfrmClientMaster)
+        End Get
+    End Property
+End Module
+
+''' <summary>The client master as the other program's L&amp;D master screen: the signed-in login, its L&amp;D tab, and the
+''' code that stands for all firms, which this program has none of.</summary>
+Friend NotInheritable Class JvMasterScreen
+    Private ReadOnly moForm As FrmClientMaster_New
+
+    Friend Sub New(ByVal poForm As FrmClientMaster_New)
+        moForm = poForm
+    End Sub
+
+    Friend ReadOnly Property loginid As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+
+    Friend ReadOnly Property loUsrLDDetails As UsrLDDetails
+        Get
+            Return moForm.loUsrLDDetails
+        End Get
+    End Property
+
+    Friend ReadOnly Property lcAllFirmCode As String
+        Get
+            Return ""
+        End Get
+    End Property
+End Class

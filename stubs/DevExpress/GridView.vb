@@ -1314,6 +1314,12 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
                 Return If(dgv.DisplayedRowCount(False) < dgv.RowCount, ScrollBarPresence.Visible, ScrollBarPresence.Hidden)
             End Get
         End Property
+        ''' <summary>The appearances the view paints with.</summary>
+        Public ReadOnly Property PaintAppearance As GridViewAppearances
+            Get
+                Return _view.Appearance
+            End Get
+        End Property
     End Class
 
     Public Class GridCellInfo

@@ -303,6 +303,14 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public ReadOnly Property FilterPanel As New AppearanceObject
         Public ReadOnly Property ColumnFilterButton As New AppearanceObject
         Public ReadOnly Property VertLine As New AppearanceObject
+        Private ReadOnly _named As New Dictionary(Of String, AppearanceObject)(StringComparer.OrdinalIgnoreCase)
+        ''' <summary>The appearance of the given name: one of the parts above, else one kept under that name.</summary>
+        Public Function GetAppearance(name As String) As AppearanceObject
+            Dim part = Me.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.IgnoreCase)
+            If part IsNot Nothing AndAlso part.PropertyType Is GetType(AppearanceObject) Then Return CType(part.GetValue(Me), AppearanceObject)
+            If Not _named.ContainsKey(name) Then _named(name) = New AppearanceObject()
+            Return _named(name)
+        End Function
     End Class
 
     ''' <summary>A view of a GridControl.</summary>

@@ -481,4 +481,33 @@ Partial Public Class ClientMasterTests
             Close(screen, menu)
         End Try
     End Sub
+
+    ''' <summary>The JV tab (UsrJVdetails.vb, shown for journal transactions): ticking "clear" empties its JV details
+    ''' (amount, series, exchange, narration, scheme). Its scheme box takes the scheme's number from the L&amp;D schemes
+    ''' (ldscheme) as the user leaves it, but no piece gives the box its list, so a scheme typed there does not stay and
+    ''' nothing is looked up.</summary>
+    <Fact>
+    Public Sub JvTabClearsItsDetails()
+        Setting("gstrtranstype").SetValue(Nothing, "Journal")
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Dim scheme = Field(screen, "loUsrJVDetails", "geSchemeDescription")
+            Dim number = Field(screen, "loUsrJVDetails", "ntxtJrgjvAmt")
+            scheme.Text = "MONTHLY JV SCHEME"
+            Assert.Empty(Leave(scheme))
+            Assert.Equal(("", "", True), (scheme.Text, number.Text, number.Enabled))
+            number.Text = "2500"
+            Field(screen, "loUsrJVDetails", "cboVelnedexJVSeries").Text = "S1"
+            Field(screen, "loUsrJVDetails", "mnoVelnedexJvNarration").Text = "JOURNAL FOR T22"
+            LoginTests.Answering(Sub() Field(Of CheckBox)(screen, "loUsrJVDetails", "chkclearjvdetails").Checked = True)
+            Assert.Equal(("0", "", ""), (number.Text, Field(screen, "loUsrJVDetails", "cboVelnedexJVSeries").Text, Field(screen, "loUsrJVDetails", "mnoVelnedexJvNarration").Text))
+        Finally
+            Close(screen, menu)
+            Setting("gstrtranstype").SetValue(Nothing, "")
+        End Try
+    End Sub
 End Class
