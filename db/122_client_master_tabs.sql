@@ -103,3 +103,16 @@ CREATE VIEW zensatro.vwbridbdetails AS SELECT bridbcode, description, isactive F
 -- The L&D schemes the JV tab's scheme look-up reads (UsrJVdetails.vb): a scheme's number by its description.
 CREATE TABLE zensatro.ldscheme (njrgschemeno numeric, cscheme varchar(100));
 INSERT INTO zensatro.ldscheme (njrgschemeno, cscheme) VALUES (2201, 'MONTHLY JV SCHEME'), (2202, 'QUARTERLY JV SCHEME');
+
+-- The Dalvezo program's lists its tab's look-ups read (UsrDalveZoDet.vb): trading types, tariff plans, ODIN products,
+-- and the service branches its F2 search lists (a firm's and brand's top-level branches still billing).
+CREATE TABLE zensatro.s_ci_trade_type (trtradetype varchar(10), trtradetypedesc varchar(60));
+INSERT INTO zensatro.s_ci_trade_type (trtradetype, trtradetypedesc) VALUES ('C', 'CASH'), ('M', 'MARGIN');
+CREATE TABLE zensatro.s_tv_tariff_plan (tariff_plan_code varchar(10), tariff_name varchar(60));
+INSERT INTO zensatro.s_tv_tariff_plan (tariff_plan_code, tariff_name) VALUES ('T1', 'STANDARD PLAN'), ('T2', 'PREMIUM PLAN');
+CREATE TABLE zensatro.s_so_add_prod (scaddprod varchar(10), scaddproddesc varchar(60));
+INSERT INTO zensatro.s_so_add_prod (scaddprod, scaddproddesc) VALUES ('OD1', 'ODIN DIET'), ('OD2', 'ODIN INTEGRATED');
+CREATE TABLE zensatro.s_branch_unit (branch_code varchar(10), branch_description varchar(60), branch_level varchar(2),
+    stop_billing_ind varchar(1), brand_code varchar(20), firm_code varchar(20));
+INSERT INTO zensatro.s_branch_unit (branch_code, branch_description, branch_level, stop_billing_ind, brand_code, firm_code) VALUES
+  ('SB1', 'PUNE SERVICE', '0', 'N', 'HO', 'F22'), ('SB2', 'CLOSED SERVICE', '0', 'Y', 'HO', 'F22');

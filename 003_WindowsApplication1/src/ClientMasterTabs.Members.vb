@@ -268,3 +268,55 @@ Friend NotInheritable Class JvMasterScreen
         End Get
     End Property
 End Class
+
+''' <summary>The other program's settings and helpers that the Dalvezo tab (UsrDalveZoDet.vb) passes: its queries go
+''' unencrypted (pubDBCon 0) over this program's own connection, its errors to this program's error handler, its
+''' searches' results split on frmCommonSearch's "@", and its main screen is the open client master.</summary>
+Friend Module ClientMasterDalvezoGlobals
+    Friend pubDBCon As Integer
+    Friend pubRandomValue As Single
+    Friend pubConstr As String = ""
+    Friend pubSystemParam As String = ""
+    Friend pubDefaultLocationCode As String() = {""}
+    Friend pubformaction As String = ""
+    Friend pubLDFirmName As String = ""
+    Friend pubLDBranchCode As String = ""
+    Friend DeliValue As String = "@"
+
+    ''' <summary>The query's rows through this program's LD_DataTable; a query that fails gives its error in pcError and no rows.</summary>
+    Friend Function fnGetDataset(ByVal pcSql As String, ByVal pcConnect As String, ByVal pcParam As String, ByVal pcLocation As String, ByRef pcError As String, ByVal pnEncrypt As Object) As DataTable
+        Return clsCore.GetDataTable(pcSql, pcConnect, pcParam, pcLocation, pcError, 0)
+    End Function
+
+    Friend Sub WriteToErrorLogFile(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    Friend ReadOnly Property pubMainForm As DalvezoMainScreen
+        Get
+            Return New DalvezoMainScreen(gfrmClientMaster)
+        End Get
+    End Property
+End Module
+
+''' <summary>The client master as the Dalvezo program's main screen: its record is open for the signed-in user (blank
+''' before a login), and its L&amp;D tab.</summary>
+Friend NotInheritable Class DalvezoMainScreen
+    Private ReadOnly moForm As FrmClientMaster_New
+
+    Friend Sub New(ByVal poForm As FrmClientMaster_New)
+        moForm = poForm
+    End Sub
+
+    Friend ReadOnly Property pubrecid As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+
+    Friend ReadOnly Property loUsrLDDetails As UsrLDDetails
+        Get
+            Return moForm.loUsrLDDetails
+        End Get
+    End Property
+End Class

@@ -510,4 +510,37 @@ Partial Public Class ClientMasterTests
             Setting("gstrtranstype").SetValue(Nothing, "")
         End Try
     End Sub
+
+    ''' <summary>The Dalvezo tab (UsrDalveZoDet.vb, shown for the NS entity) lists its trading types, tariff plans and
+    ''' ODIN products as it comes up (a blank choice first), and frees the third party's fields while its
+    ''' authorisation is ticked.</summary>
+    <Fact>
+    Public Sub DalvezoTabLooksUpItsListsAndFreesTheThirdParty()
+        Dim legal = CType(Setting("gstrlegal").GetValue(Nothing), String())
+        legal(16) = "NS"
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            ShowTab(screen, "tbpagDalvezoSpecific")
+            Dim list = Function(box As String, column As String) CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrDalveZoDet", box).Properties.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) Convert.ToString(r(column))).ToArray()
+            Assert.Equal({"", "CASH", "MARGIN"}, list("leRgTradingType", "trtradetypedesc"))
+            Assert.Equal({"", "PREMIUM PLAN", "STANDARD PLAN"}, list("leRgTariffPlan", "tariff_name").OrderBy(Function(n) n))
+            Assert.Equal({"", "ODIN DIET", "ODIN INTEGRATED"}, list("leRgODINProduct", "scaddproddesc"))
+            Dim tariff = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrDalveZoDet", "leRgTariffPlan")
+            tariff.EditValue = "T2"
+            Assert.Equal("PREMIUM PLAN", tariff.Text)
+            Dim party = {"ctxtRgThirdPartyMobile", "ctxtRgThirdPartyName", "ctxtRgThirdPartyPhone", "ctxtThirdPartyRelation", "ctxtRgThirdPartyPan"}.Select(Function(n) Field(screen, "loUsrDalveZoDet", n)).ToArray()
+            Dim authorised = Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrDalveZoDet", "chkrgThirdPartyAuth")
+            LoginTests.Answering(Sub() authorised.Checked = True)
+            Assert.All(party, Sub(f) Assert.True(f.Enabled))
+            LoginTests.Answering(Sub() authorised.Checked = False)
+            Assert.All(party, Sub(f) Assert.False(f.Enabled))
+        Finally
+            Close(screen, menu)
+            legal(16) = ""
+        End Try
+    End Sub
 End Class
