@@ -116,3 +116,13 @@ CREATE TABLE zensatro.s_branch_unit (branch_code varchar(10), branch_description
     stop_billing_ind varchar(1), brand_code varchar(20), firm_code varchar(20));
 INSERT INTO zensatro.s_branch_unit (branch_code, branch_description, branch_level, stop_billing_ind, brand_code, firm_code) VALUES
   ('SB1', 'PUNE SERVICE', '0', 'N', 'HO', 'F22'), ('SB2', 'CLOSED SERVICE', '0', 'Y', 'HO', 'F22');
+
+-- The NORBENO program's profiles, bank branches and agents its tab's code boxes name (UsrNORBENODet.2); its source
+-- branch is one of the branches of db/118's zensatro.branch.
+CREATE TABLE zensatro.profile (profilecode varchar(20), profilename varchar(100));
+INSERT INTO zensatro.profile (profilecode, profilename) VALUES ('P22', 'HIGH NET WORTH');
+CREATE TABLE zensatro.bankbranch (bankbranchcode varchar(20), bankbranchname varchar(100));
+INSERT INTO zensatro.bankbranch (bankbranchcode, bankbranchname) VALUES ('BB22', 'IDBI PUNE CAMP');
+CREATE TABLE zensatro.agent (agentcode varchar(20), agentname varchar(100));
+INSERT INTO zensatro.agent (agentcode, agentname) VALUES ('TL22', 'TEAM LEAD ONE'), ('DS22', 'DST LEAD TWO');
+INSERT INTO zensatro.branch (branchcode, branchname) VALUES ('SB22', 'NORBENO SOURCE BRANCH');

@@ -320,3 +320,40 @@ Friend NotInheritable Class DalvezoMainScreen
         End Get
     End Property
 End Class
+
+' The other program's common module and data object that the NORBENO tab's code boxes (UsrNORBENODet.2) name: inside
+' the tab, as "Common" names System.Data.Common for every other file. Its record is open for the signed-in user, its
+' queries go over this program's own connection and its errors to this program's error handler.
+Partial Public Class UsrNORBENODet
+    Private NotInheritable Class Common
+        Friend Shared ReadOnly servername As String = ""
+        Friend Shared ReadOnly con As String = ""
+        Friend Shared ReadOnly g_Tran As String() = {""}
+
+        Friend Shared ReadOnly Property SQLDatabase As NorbenoRecord
+            Get
+                Return New NorbenoRecord()
+            End Get
+        End Property
+
+        Friend Shared Sub ShowErrorMessage(ByVal ex As Exception, ByVal frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+    End Class
+
+    ''' <summary>The NORBENO program's open record: open for the signed-in user, blank before a login.</summary>
+    Private NotInheritable Class NorbenoRecord
+        Friend ReadOnly Property dbRecordID As String
+            Get
+                Return gcUserId
+            End Get
+        End Property
+    End Class
+
+    Private NotInheritable Class PosDataObject
+        ''' <summary>The query's rows through this program's LD_DataTable; a query that fails gives its error in pcError and no rows.</summary>
+        Friend Shared Function PopulateWithQuery(ByVal pcSql As String, ByVal pcServer As String, ByVal pcConnect As String, ByVal pcTran As String, ByRef pcError As String, ByVal poForm As Object) As DataTable
+            Return clsCore.GetDataTable(pcSql, pcServer, pcConnect, pcTran, pcError, 0)
+        End Function
+    End Class
+End Class

@@ -543,4 +543,35 @@ Partial Public Class ClientMasterTests
             legal(16) = ""
         End Try
     End Sub
+
+    ''' <summary>The NORBENO tab's other code boxes (UsrNORBENODet.2) name the profile, source bank branch, source branch,
+    ''' team leader agent and DST of the code the user gives as the user leaves them; an unknown code names no one.</summary>
+    <Fact>
+    Public Sub NorbenoTabNamesItsProfileBranchesAndTeamLeaders()
+        Dim legal = CType(Setting("gstrlegal").GetValue(Nothing), String())
+        legal(16) = "NORBENO"
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Dim validating = GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim leave = Function(code As String, value As String, name As String) As String
+                        Dim box = Field(Of DevExpress.XtraEditors.GridLookUpEdit)(screen, "loUsrNORBENODetails", code)
+                        box.EditValue = value
+                        Assert.Empty(LoginTests.Answering(Sub() validating.Invoke(box, {New System.ComponentModel.CancelEventArgs()})))
+                        Return Field(screen, "loUsrNORBENODetails", name).Text
+                    End Function
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Assert.Equal("", leave("geProfileCode", "NOSUCH", "ctxtProfileName"))
+            Assert.Equal("HIGH NET WORTH", leave("geProfileCode", "P22", "ctxtProfileName"))
+            Assert.Equal("IDBI PUNE CAMP", leave("geSourceBankBranch", "BB22", "ctxtSourceBankBranchName"))
+            Assert.Equal("NORBENO SOURCE BRANCH", leave("geSourceBranch", "SB22", "ctxtSourceBranchName"))
+            Assert.Equal("TEAM LEAD ONE", leave("geTeamLeaderAgentCode", "TL22", "ctxtTeamLeaderAgentName"))
+            Assert.Equal("DST LEAD TWO", leave("geTeamLeaderDSTCode", "DS22", "ctxtTeamLeaderDSTName"))
+        Finally
+            Close(screen, menu)
+            legal(16) = ""
+        End Try
+    End Sub
 End Class
