@@ -1,0 +1,342 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The CDSL and NSDL masters (group B-CDSL-NSDL-masters) as frmMenu opens them for the seeded user after the HO
+' login, driven through their own toolbars against the local database (db/start.sh, db/125_cdsl_masters.sql).
+' Needs an X display. The helpers are OtherMastersTests' (Opened, Doing, Click, Member, Type, Rows, Leave).
+Partial Public Class CdslNsdlMastersTests
+    Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    <Theory>
+    <InlineData("mnuCDSLBranch", "FrmCDSLBranchMaster")>
+    <InlineData("mnunsdlbranch", "FrmCDSLBranchMaster")>
+    <InlineData("mnuCDSLCourierMaster", "FrmCDSLCourierMaster")>
+    <InlineData("mnuNSDLCourierMaster", "FrmCDSLCourierMaster")>
+    <InlineData("mnuCDSLDebarredEntityMast", "FrmCDSLDebarredEntityMaster")>
+    <InlineData("mnuCDSLDebarredEntityMaster", "FrmCDSLDebarredEntityMaster")>
+    <InlineData("mnuNSDLDebarredMaster", "FrmCDSLDebarredEntityMaster")>
+    <InlineData("mnuCDSLDepositoryMaster", "FrmCDSLDepositoryMaster")>
+    <InlineData("mnuCDSLFamily", "FrmCDSLFamilymaster")>
+    <InlineData("mnunsdlfamily", "FrmCDSLFamilymaster")>
+    <InlineData("mnuCDSLGeneralAccount", "FrmCDSLGeneralAccount")>
+    <InlineData("mnuNSDLGeneralAccount", "FrmCDSLGeneralAccount")>
+    <InlineData("mnuCDSLGroupMaster", "FrmCDSLGroupMaster")>
+    <InlineData("mnuCDSLPromotersMast", "frmCDSLPromotersDefMasters")>
+    <InlineData("mnuNSDLPromotersMaster", "frmCDSLPromotersDefMasters")>
+    <InlineData("mnucdslregion", "FrmCDSLRegionMaster")>
+    <InlineData("MnuCDSLRejectioMaster", "frmCDSLRejectionMaster")>
+    <InlineData("mnuNSDLRejectionMast", "frmCDSLRejectionMaster")>
+    <InlineData("mnuCDSLRemissier", "FrmCDSLRemissierMaster")>
+    <InlineData("mnuCDSLSMSMessageDetails", "FrmCDSLSMSMessageDetails")>
+    <InlineData("mnuCDSLSmsProvider", "FrmCDSLSmsProvider")>
+    <InlineData("mnuCDSLSubFamily", "FrmCDSLSubFamily")>
+    <InlineData("mnucdslzonal", "FrmCDSLZonalmaster")>
+    <InlineData("mnuNSDLGroupMaster", "FrmNSDLGroupMaster")>
+    <InlineData("mnuNSDLRegionMaster", "FrmNSDLRegionMaster")>
+    <InlineData("mnuNSDLRemissier", "FrmNSDLRemissierMaster")>
+    <InlineData("mnuNSDLSMSMessageDetails", "FrmNSDLSMSMessageDetails")>
+    Public Sub MenuItemOpensItsScreen(item As String, screen As String)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
+        Try
+            Dim shown = OtherMastersTests.Doing(Sub() button.PerformClick())
+            Dim opened = menu.MdiChildren.Where(Function(f) f.GetType().Name = screen AndAlso Not f.IsDisposed).ToList()
+            Assert.True(opened.Count = 1 AndAlso opened(0).Visible, String.Join(" | ", shown))
+            Assert.False(button.Enabled)
+            Assert.True(shown.Count = 0, String.Join(" | ", shown))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            button.Enabled = True
+        End Try
+    End Sub
+
+    ''' <summary>Clicks the screen's toolbar button of that name (its menu bar, mnuBarAutomate, as LD_ToolBar names each
+    ''' button by its caption) and answers what it shows as OtherMastersTests.Doing does.</summary>
+    Friend Shared Function Press(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
+        Dim bar = screen.GetType().GetProperty("mnuBarAutomate", Any).GetValue(screen)
+        Dim manager As DevExpress.XtraBars.BarManager = bar.GetType().GetProperty("brMainMenu", Any).GetValue(bar)
+        Dim item = manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = button)
+        Assert.True(item.Enabled, button & " is disabled")
+        Return OtherMastersTests.Doing(Sub() item.PerformClick(), answer, pick)
+    End Function
+
+    Private Shared Function Count(sql As String) As Long
+        Return CLng(OtherMastersTests.Rows(sql).Rows(0)(0))
+    End Function
+
+    Private Shared Function FirmDpId() As String
+        Return CStr(OtherMastersTests.Rows("select ndpid from dpcdsl.tblcompany where nfirmnumber = 1").Rows(0)(0))
+    End Function
+
+    ''' <summary>
+    ''' The CDSL zonal master adds a zone for the firm, finds it again with Browse, renames it; the region master adds a
+    ''' region of that zone and deletes it; then the zonal master deletes the zone.
+    ''' </summary>
+    <Fact>
+    Public Sub ZonalAndRegionMastersAddFindChangeAndDelete()
+        Dim zonal = OtherMastersTests.Opened("mnucdslzonal", "FrmCDSLZonalmaster")
+        Try
+            Dim screen = zonal.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Type(screen, "ctxtZonalCode", "ZW")
+            OtherMastersTests.Type(screen, "ctxtZonalName", "West Zone")
+            OtherMastersTests.Type(screen, "ctxtCity", "Mumbai")
+            OtherMastersTests.Type(screen, "ntxtPinCode", "400001")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpcdsl.tblzomast where czocode = 'ZW' and czoname = 'West Zone' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtZonalName", "")
+            Press(screen, "Browse", pick:=FirmDpId())
+            Assert.Equal("West Zone", OtherMastersTests.Member(screen, "ctxtZonalName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtZonalName", "Western Zone")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpcdsl.tblzomast where czocode = 'ZW' and czoname = 'Western Zone'"))
+        Finally
+            OtherMastersTests.Leave(zonal)
+        End Try
+
+        Dim region = OtherMastersTests.Opened("mnucdslregion", "FrmCDSLRegionMaster")
+        Try
+            Dim screen = region.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            screen.GetType().GetMethod("FillZonalCode", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing})
+            OtherMastersTests.Member(screen, "leZonalCode").EditValue = "ZW"
+            OtherMastersTests.Type(screen, "ctxtRegionCode", "RW1")
+            OtherMastersTests.Type(screen, "ctxtRegionName", "Mumbai Region")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpcdsl.tblromast where crocode = 'RW1' and czocode = 'ZW' and nfirmnumber = 1"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpcdsl.tblromast where crocode = 'RW1'"))
+        Finally
+            OtherMastersTests.Leave(region)
+        End Try
+
+        zonal = OtherMastersTests.Opened("mnucdslzonal", "FrmCDSLZonalmaster")
+        Try
+            Press(zonal.Screen, "Browse", pick:=FirmDpId())
+            Assert.Contains("Record Deleted Successfully", Press(zonal.Screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpcdsl.tblzomast where czocode = 'ZW'"))
+        Finally
+            OtherMastersTests.Leave(zonal)
+        End Try
+    End Sub
+
+    ''' <summary>On a Branch login the zonal master saves and deletes a zone through the service's host.</summary>
+    <Fact>
+    Public Sub BranchLoginZonalMasterSavesAndDeletesThroughTheService()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnucdslzonal", "FrmCDSLZonalmaster", branch:=True)
+                Dim screen = opened.Screen
+                Press(screen, "Add")
+                OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+                OtherMastersTests.Type(screen, "ctxtZonalCode", "ZB")
+                OtherMastersTests.Type(screen, "ctxtZonalName", "Branch Zone")
+                OtherMastersTests.Type(screen, "ntxtPinCode", "400001")
+                Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+                Assert.Equal(1L, Count("select count(*) from dpcdsl.tblzomast where czocode = 'ZB' and czoname = 'Branch Zone'"))
+                Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+                Assert.Equal(0L, Count("select count(*) from dpcdsl.tblzomast where czocode = 'ZB'"))
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>The NSDL group master adds a group for the firm, finds it again with Browse, renames it and deletes it.</summary>
+    <Fact>
+    Public Sub NsdlGroupMasterAddsFindsChangesAndDeletesAGroup()
+        Dim opened = OtherMastersTests.Opened("mnuNSDLGroupMaster", "FrmNSDLGroupMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Type(screen, "ctxtGroupCode", "GN1")
+            OtherMastersTests.Type(screen, "ctxtGroupName", "Northern Group")
+            OtherMastersTests.Type(screen, "ctxtRemarks", "Delhi clients")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpnsdl.tblgroup where cgroupcode = 'GN1' and cgroupname = 'Northern Group' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtGroupName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select cdpid from dpnsdl.tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Northern Group", OtherMastersTests.Member(screen, "ctxtGroupName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtGroupName", "North Group")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpnsdl.tblgroup where cgroupcode = 'GN1' and cgroupname = 'North Group'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpnsdl.tblgroup where cgroupcode = 'GN1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The rejection master adds a code with its reason in the depository's table, finds it again with Browse,
+    ''' changes the reason and deletes it.</summary>
+    <Theory>
+    <InlineData("MnuCDSLRejectioMaster", "dpcdsl.tblrejectionmast", "nrejectioncode::text", "crejectiondesc")>
+    <InlineData("mnuNSDLRejectionMast", "dpnsdl.tblrejreason", "crejectioncode", "crejectionreason")>
+    Public Sub RejectionMasterAddsFindsChangesAndDeletesACode(item As String, table As String, code As String, reason As String)
+        Dim opened = OtherMastersTests.Opened(item, "frmCDSLRejectionMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Type(screen, "cTxtRejectionCode", "71")
+            OtherMastersTests.Type(screen, "MeReason", "Signature mismatch")
+            Press(screen, "Save")
+            Assert.Equal(1L, Count("select count(*) from " & table & " where " & code & " = '71' and " & reason & " = 'Signature mismatch'"))
+
+            OtherMastersTests.Type(screen, "MeReason", "")
+            Press(screen, "Browse", pick:="71")
+            Assert.Equal("Signature mismatch", OtherMastersTests.Member(screen, "MeReason").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "MeReason", "Signature differs")
+            Press(screen, "Save")
+            Assert.Equal(1L, Count("select count(*) from " & table & " where " & code & " = '71' and " & reason & " = 'Signature differs'"))
+            Press(screen, "Delete")
+            Assert.Equal(0L, Count("select count(*) from " & table & " where " & code & " = '71'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The family master (CDSL and NSDL) adds a family of the firm's branch, finds it again with Browse, renames
+    ''' it and deletes it, in the depository's own table.</summary>
+    <Theory>
+    <InlineData("mnuCDSLFamily", "dpcdsl", "ndpid")>
+    <InlineData("mnunsdlfamily", "dpnsdl", "cdpid")>
+    Public Sub FamilyMasterAddsFindsChangesAndDeletesAFamily(item As String, schema As String, dpId As String)
+        Dim opened = OtherMastersTests.Opened(item, "FrmCDSLFamilymaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            screen.GetType().GetMethod("FillBranchCode", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing})
+            OtherMastersTests.Member(screen, "leBranch").EditValue = "BRF"
+            OtherMastersTests.Type(screen, "ctxtFamilyCode", "FM1")
+            OtherMastersTests.Type(screen, "ctxtFamilyName", "Shah Family")
+            OtherMastersTests.Type(screen, "ctxtAdd1", "12 Marine Drive")
+            OtherMastersTests.Type(screen, "ntxtPinCode", "400020")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblfamily where cfamilycode = 'FM1' and cbranchcode = 'BRF' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtFamilyName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Shah Family", OtherMastersTests.Member(screen, "ctxtFamilyName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtFamilyName", "Shah Family Trust")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblfamily where cfamilycode = 'FM1' and cfamilyname = 'Shah Family Trust'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from " & schema & ".tblfamily where cfamilycode = 'FM1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The CDSL remissier master (of the firm's branch) and the NSDL one add a remissier, find it again with
+    ''' Browse, rename it and delete it, in the depository's own table.</summary>
+    <Theory>
+    <InlineData("mnuCDSLRemissier", "FrmCDSLRemissierMaster", "dpcdsl", "ndpid")>
+    <InlineData("mnuNSDLRemissier", "FrmNSDLRemissierMaster", "dpnsdl", "cdpid")>
+    Public Sub RemissierMasterAddsFindsChangesAndDeletesARemissier(item As String, screenName As String, schema As String, dpId As String)
+        Dim opened = OtherMastersTests.Opened(item, screenName)
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            If schema = "dpcdsl" Then
+                OtherMastersTests.Type(screen, "ctxtBranchCode", "BRF")
+                OtherMastersTests.Type(screen, "ctxtBranchName", "Fort Branch")
+            End If
+            OtherMastersTests.Type(screen, "ctxtRemissierCode", "RM1")
+            OtherMastersTests.Type(screen, "ctxtRemissierName", "Mehta Broking")
+            OtherMastersTests.Type(screen, "ctxtAdd1", "4 Hamam Street")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblremimast where cremissiercode = 'RM1' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtRemissierName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Mehta Broking", OtherMastersTests.Member(screen, "ctxtRemissierName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtRemissierName", "Mehta Share Broking")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblremimast where cremissiercode = 'RM1' and cremissiername = 'Mehta Share Broking'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from " & schema & ".tblremimast where cremissiercode = 'RM1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The NSDL region master adds a region of the firm's zone, finds it again with Browse, renames it and deletes
+    ''' it.</summary>
+    <Fact>
+    Public Sub NsdlRegionMasterAddsFindsChangesAndDeletesARegion()
+        Dim opened = OtherMastersTests.Opened("mnuNSDLRegionMaster", "FrmNSDLRegionMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            screen.GetType().GetMethod("FillZonalCode", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing})
+            OtherMastersTests.Member(screen, "leZonalCode").EditValue = "ZN"
+            OtherMastersTests.Type(screen, "ctxtRegionCode", "RN1")
+            OtherMastersTests.Type(screen, "ctxtRegionName", "Delhi Region")
+            OtherMastersTests.Type(screen, "ctxtCity", "Delhi")
+            OtherMastersTests.Type(screen, "ntxtPinCode", "110001")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpnsdl.tblromast where crocode = 'RN1' and czocode = 'ZN' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtRegionName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select cdpid from dpnsdl.tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Delhi Region", OtherMastersTests.Member(screen, "ctxtRegionName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtRegionName", "New Delhi Region")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from dpnsdl.tblromast where crocode = 'RN1' and croname = 'New Delhi Region'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpnsdl.tblromast where crocode = 'RN1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The general account master (CDSL and NSDL) adds an account of an account group, finds it again with
+    ''' Browse, renames it and deletes it, in the depository's own table.</summary>
+    <Theory>
+    <InlineData("mnuCDSLGeneralAccount", "dpcdsl", "ndpid")>
+    <InlineData("mnuNSDLGeneralAccount", "dpnsdl", "cdpid")>
+    Public Sub GeneralAccountMasterAddsFindsChangesAndDeletesAnAccount(item As String, schema As String, dpId As String)
+        Dim opened = OtherMastersTests.Opened(item, "FrmCDSLGeneralAccount")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Type(screen, "ctxtAccountCode", "GA1")
+            OtherMastersTests.Type(screen, "ctxtAccountName", "Courier Charges")
+            OtherMastersTests.Member(screen, "leGroupCode").EditValue = "EXP"
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblgeneralacct where caccountcode = 'GA1' and cgroupcode = 'EXP' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtAccountName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Courier Charges", OtherMastersTests.Member(screen, "ctxtAccountName").Text)
+            Press(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtAccountName", "Courier and Postage")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblgeneralacct where caccountcode = 'GA1' and caccountname = 'Courier and Postage'"))
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from " & schema & ".tblgeneralacct where caccountcode = 'GA1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+End Class
