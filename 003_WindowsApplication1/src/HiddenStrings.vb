@@ -187,4 +187,10 @@ Namespace Global
             Return StringTable.GetString(n)
         End Function
     End Class
+    ''' <summary>The NSDL charges screen's designer reads its captions and names as StringDecryptor.Decrypt(n): the string at offset n.</summary>
+    Public NotInheritable Class StringDecryptor
+        Public Shared Function Decrypt(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
 End Namespace

@@ -38,4 +38,5 @@ Partial Class frmCDSLCharges
     Private Event CancelRecord As CancelRecordEventHandler
     Private Event SearchRecord As SearchRecordEventHandler
     Private Event CloseForm As CloseFormEventHandler
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -45,4 +45,5 @@ Partial Class frmHolidayMaster
     Private Event HolidayEvent3 As HolidayEvent3Handler
     Private Event HolidayEvent4 As HolidayEvent4Handler
     Private Event HolidayEvent5 As HolidayEvent5Handler
+    Private components As System.ComponentModel.IContainer
 End Class

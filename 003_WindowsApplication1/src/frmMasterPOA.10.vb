@@ -10,7 +10,7 @@ Imports CCMService.Entity
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmMasterPOA
     Inherits DevExpress.XtraEditors.XtraForm
-    Implements CCMService.Entity.IMenuDetails
+    Implements IMenuDetails
 
     'Required by the Windows Form Designer
 
@@ -21,16 +21,16 @@ Partial Public Class frmMasterPOA
     ''' an event with no subscriber does nothing, so the form works without a handler for every
     ''' action.
     ''' </summary>
-    Public Event frmAdd As frmAddEventHandler
-    Public Event frmEdit As frmEditEventHandler
-    Public Event frmDelete As frmDeleteEventHandler
-    Public Event frmRefresh As frmRefreshEventHandler
-    Public Event frmSave As frmSaveEventHandler
-    Public Event frmBrowse As frmBrowseEventHandler
-    Public Event frmFind As frmFindEventHandler
-    Public Event frmPrint As frmPrintEventHandler
-    Public Event frmExcel As frmExcelEventHandler
-    Public Event frmExit As frmExitEventHandler
+    Private Event frmAdd As frmAddEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmFind As frmFindEventHandler
+    Private Event frmPrint As frmPrintEventHandler
+    Private Event frmExcel As frmExcelEventHandler
+    Private Event frmExit As frmExitEventHandler
     ''' <summary>
     ''' mnDPid starts at 0 and mcPOAInternalrefid starts as Nothing until code sets them. Checks for
     ''' "no record selected" must therefore treat both 0 and Nothing as unset, not only an empty

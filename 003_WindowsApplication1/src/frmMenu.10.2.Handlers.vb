@@ -7,18 +7,6 @@ Imports CCMAuthentication
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Most handlers follow one pattern. They call MainformDisplay, open the form's default
-    ''' instance as an MDI child, then disable the menu item so that instance is not shown twice.
-    ''' Nothing in this class re-enables an item.
-    ''' </summary>
-    Private Sub mnunsdlcharges_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlcharges.ItemClick
-        MainformDisplay()
-        FrmNSDLCharges.MdiParent = Me
-        FrmNSDLCharges.Show()
-        mnunsdlcharges.Enabled = False
-    End Sub
-
     Private Sub mnuldglobalmodification_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldglobalmodification.ItemClick
         MainformDisplay()
         frmLDGlobalmodification.MdiParent = Me

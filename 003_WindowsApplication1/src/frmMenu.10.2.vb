@@ -6,6 +6,18 @@ Imports CCMAuthentication
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
+    ''' <summary>
+    ''' Most handlers follow one pattern. They call MainformDisplay, open the form's default
+    ''' instance as an MDI child, then disable the menu item so that instance is not shown twice.
+    ''' Nothing in this class re-enables an item.
+    ''' </summary>
+    Private Sub mnunsdlcharges_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlcharges.ItemClick
+        MainformDisplay()
+        FrmNSDLCharges.MdiParent = Me
+        FrmNSDLCharges.Show()
+        mnunsdlcharges.Enabled = False
+    End Sub
+
     Private Sub PicApexLogo_MouseHover(sender As Object, e As EventArgs) Handles PicApexLogo.MouseHover
         ' The cursor is set on the whole form, not on the logo. MouseLeave puts back the arrow,
         ' not whatever cursor was there before.

@@ -12,6 +12,78 @@ Imports CCMDPBase
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private Sub mnuCDSLAutomateEmail_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLAutomateEmail.ItemClick
+        MainformDisplay()
+        Dim objCDSLAutoEmailFax As New FrmCDSLAutoEmailFax(New DpDetail(Depository.CDSL))
+        objCDSLAutoEmailFax.MdiParent = Me
+        objCDSLAutoEmailFax.Show()
+        mnuCDSLAutomateEmail.Enabled = False
+
+    End Sub
+
+    Private Sub mnuNSDLAutomateEmail_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLAutomateEmail.ItemClick
+        MainformDisplay()
+        ' Only this handler passes a second, text argument to DpDetail. The CDSL automate email
+        ' item passes the depository alone.
+        Dim objCDSLAutoEmailFax As New FrmCDSLAutoEmailFax(New DpDetail(Depository.NSDL, "NSDL Automate Email"))
+        objCDSLAutoEmailFax.MdiParent = Me
+        objCDSLAutoEmailFax.Show()
+        mnuNSDLAutomateEmail.Enabled = False
+    End Sub
+
+    Private Sub mnuLDHolidayMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDHolidayMaster.ItemClick
+        MainformDisplay()
+        frmHolidayMaster.MdiParent = Me
+        ' The LD, CDSL and NSDL holiday items all drive this one default instance of
+        ' frmHolidayMaster and differ only in nHolidayindex: 1 here, 2 for CDSL, 3 for NSDL. A
+        ' later click on another holiday item overwrites the index on the same form object. Each
+        ' item is disabled separately, so the other two stay clickable.
+        frmHolidayMaster.nHolidayindex = 1
+        frmHolidayMaster.Show()
+        mnuLDHolidayMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuCDSLHolidayMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLHolidayMaster.ItemClick
+        MainformDisplay()
+        frmHolidayMaster.MdiParent = Me
+        ' This is the same shared instance as the LD and NSDL holiday items. Only the index
+        ' differs.
+        frmHolidayMaster.nHolidayindex = 2
+        frmHolidayMaster.Show()
+        mnuCDSLHolidayMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuNSDLHolidayMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLHolidayMaster.ItemClick
+        MainformDisplay()
+        frmHolidayMaster.MdiParent = Me
+        ' This is the same shared instance as the LD and CDSL holiday items. Only the index
+        ' differs.
+        frmHolidayMaster.nHolidayindex = 3
+        frmHolidayMaster.Show()
+        mnuNSDLHolidayMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuldNbfcPoaslipmast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldNbfcPoaslipmast.ItemClick
+        MainformDisplay()
+        frmldNbfcPoaslipbook.MdiParent = Me
+        frmldNbfcPoaslipbook.Show()
+        mnuldNbfcPoaslipmast.Enabled = False
+    End Sub
+
+    Private Sub mnuLdPoaCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdPoaCategoryMaster.ItemClick
+        MainformDisplay()
+        FrmLdPOACategory.MdiParent = Me
+        FrmLdPOACategory.Show()
+        mnuLdPoaCategoryMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuLDPledgeeMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDPledgeeMast.ItemClick
+        MainformDisplay()
+        frmLDPledgeeMaster.MdiParent = Me
+        frmLDPledgeeMaster.Show()
+        mnuLDPledgeeMast.Enabled = False
+    End Sub
+
 #Region "letter"
 #End Region
 

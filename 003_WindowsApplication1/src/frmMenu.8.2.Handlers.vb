@@ -82,19 +82,6 @@ Partial Public Class frmMenu
         mnuInitBatch.Enabled = False
     End Sub
 
-    Private Sub cdslpoa_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles cdslpoa.ItemClick
-        MainformDisplay()
-        frmMasterPOA.MdiParent = Me
-        frmMasterPOA.Show()
-        cdslpoa.Enabled = False
-    End Sub
-
-    Private Sub nsdlpoa_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles nsdlpoa.ItemClick
-        frmNSDLPOAmaster.MdiParent = Me
-        frmNSDLPOAmaster.Show()
-        nsdlpoa.Enabled = False
-    End Sub
-
     Private Sub menuclquery_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles menuclquery.ItemClick
 
         MainformDisplay()

@@ -9,6 +9,19 @@ Imports System.Data.SqlClient
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private Sub cdslpoa_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles cdslpoa.ItemClick
+        MainformDisplay()
+        frmMasterPOA.MdiParent = Me
+        frmMasterPOA.Show()
+        cdslpoa.Enabled = False
+    End Sub
+
+    Private Sub nsdlpoa_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles nsdlpoa.ItemClick
+        frmNSDLPOAmaster.MdiParent = Me
+        frmNSDLPOAmaster.Show()
+        nsdlpoa.Enabled = False
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub mnurptClmast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptClmast.ItemClick
         Dim frmrept As New frmComRptClmast

@@ -70,11 +70,4 @@ Partial Public Class frmMenu
         frmComRptLet.Show()
     End Sub
 
-    Private Sub mnuCDSLCharges_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLCharges.ItemClick
-        MainformDisplay()
-        frmCDSLCharges.MdiParent = Me
-        frmCDSLCharges.Show()
-        mnuCDSLCharges.Enabled = False
-    End Sub
-
 End Class

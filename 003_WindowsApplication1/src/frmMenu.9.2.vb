@@ -12,6 +12,13 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private Sub mnuCDSLCharges_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLCharges.ItemClick
+        MainformDisplay()
+        frmCDSLCharges.MdiParent = Me
+        frmCDSLCharges.Show()
+        mnuCDSLCharges.Enabled = False
+    End Sub
+
     Private Sub mnuutireport3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport3.ItemClick
         ' A new report form is created per click, so several report windows can be open together.
         ' pnMenuIndex selects the report and is set before Show.

@@ -43,4 +43,5 @@ Partial Class frmNsdlPoaMap
     Private Event FormEvent2 As FormEventHandler2
     Private Event FormEvent3 As FormEventHandler3
     Private Event FormEvent4 As FormEventHandler4
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -46,4 +46,5 @@ Partial Class frmldNbfcPoaslipbook
     Private Event FormNotice1 As FormNotice1Handler
     Private Event FormNotice2 As FormNotice2Handler
     Private Event FormNotice3 As FormNotice3Handler
+    Private components As System.ComponentModel.IContainer
 End Class
