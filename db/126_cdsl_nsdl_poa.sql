@@ -1,0 +1,234 @@
+-- Data of the CDSL and NSDL masters' POA half (group B-CDSL-NSDL-masters): the POA category, holiday, NBFC POA slip
+-- book, CDSL charges and the CDSL and NSDL POA masters. Tables named as table@cmldlink are in ldbo, @cmcdsllink in
+-- dpcdsl, @cmnsdllink in dpnsdl (the links point at this database; OracleSql drops them), the others in zensatro. The
+-- procedures take the screens' arguments in the screens' order, the result text first ("99" and the message when
+-- done; another code and the reason otherwise). Tables the other half of the group may name too are made only when
+-- missing.
+
+CREATE SCHEMA IF NOT EXISTS ldbo;
+CREATE SCHEMA IF NOT EXISTS dpcdsl;
+CREATE SCHEMA IF NOT EXISTS dpnsdl;
+
+-- POA category master (FrmLdPOACategory): a category for each ticked firm.
+CREATE TABLE ldbo.tblpoacategory (
+  cfirmnumber varchar(10), ccategorycode varchar(10), ccategoryname varchar(60), nmaxpoabenefit numeric(12, 2),
+  PRIMARY KEY (cfirmnumber, ccategorycode));
+-- Add ("I") the category for the firms of the "~"-joined list, change ("U") or delete ("D") it in those firms.
+CREATE PROCEDURE zensatro.sp_ldpoacategory(OUT oresult varchar, IN icfirmnumber varchar, IN iccategorycode varchar,
+  IN iccategoryname varchar, IN inmaxpoabenefit numeric, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM ldbo.tblpoacategory WHERE ccategorycode = iccategorycode AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber))) THEN
+      oresult := '98~Category ' || iccategorycode || ' already exists for the firm.'; RETURN;
+    END IF;
+    INSERT INTO ldbo.tblpoacategory SELECT f, iccategorycode, iccategoryname, inmaxpoabenefit FROM zensatro.ld_firmlist(icfirmnumber) f;
+    oresult := '99~Saved Successfully.';
+  ELSIF icuact = 'U' THEN
+    UPDATE ldbo.tblpoacategory SET ccategoryname = iccategoryname, nmaxpoabenefit = inmaxpoabenefit
+     WHERE ccategorycode = iccategorycode AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99~Updated Successfully.';
+  ELSIF icuact = 'D' THEN
+    DELETE FROM ldbo.tblpoacategory WHERE ccategorycode = iccategorycode AND cfirmnumber IN (SELECT zensatro.ld_firmlist(icfirmnumber));
+    oresult := '99~Deleted Successfully.';
+  ELSE
+    oresult := '97~Unknown action ' || coalesce(icuact, '');
+  END IF;
+END $$;
+
+-- The depositories' firms: the CDSL firm 1 is DP 12012300, the NSDL firm 1 is DP IN300100.
+CREATE TABLE IF NOT EXISTS dpcdsl.tblcompany (nfirmnumber numeric, ndpid numeric);
+ALTER TABLE dpcdsl.tblcompany ADD COLUMN IF NOT EXISTS nfirmnumber numeric, ADD COLUMN IF NOT EXISTS ndpid numeric;
+INSERT INTO dpcdsl.tblcompany (nfirmnumber, ndpid) SELECT 1, 12012300 WHERE NOT EXISTS (SELECT 1 FROM dpcdsl.tblcompany WHERE nfirmnumber = 1);
+CREATE TABLE IF NOT EXISTS dpnsdl.tblcompany (nfirmnumber numeric, cdpid varchar(10));
+ALTER TABLE dpnsdl.tblcompany ADD COLUMN IF NOT EXISTS nfirmnumber numeric, ADD COLUMN IF NOT EXISTS cdpid varchar(10);
+INSERT INTO dpnsdl.tblcompany (nfirmnumber, cdpid) SELECT 1, 'IN300100' WHERE NOT EXISTS (SELECT 1 FROM dpnsdl.tblcompany WHERE nfirmnumber = 1);
+INSERT INTO dpcdsl.tblcompanymaster (ndpid, nfirmnumber) SELECT 12012300, 1 WHERE NOT EXISTS (SELECT 1 FROM dpcdsl.tblcompanymaster WHERE ndpid = 12012300);
+
+-- Holiday master (frmHolidayMaster): the L&D firms' holidays by market segment (0 all, 1 capital, 2 commodity,
+-- 3 currency), the CDSL and NSDL participants' holidays by firm.
+CREATE TABLE ldbo.tblholidaymaster (
+  cfirmnumber varchar(10), dholiday date, cdescription varchar(100), nsegment numeric, cfinancialyear varchar(10), coperator varchar(30),
+  PRIMARY KEY (cfirmnumber, dholiday));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblholiday (
+  nfirmnumber numeric, dholidaydate date, cholidaydescription varchar(100), coperator varchar(30), dlastmodifieddate date, cfinancialyear varchar(10));
+CREATE TABLE IF NOT EXISTS dpnsdl.tblholiday (
+  nfirmnumber numeric, dholidaydate date, cholidaydescription varchar(100), coperator varchar(30), dlastmodifieddate date, cfinancialyear varchar(10));
+INSERT INTO ldbo.tblholidaymaster VALUES ('1', DATE '2026-01-26', 'Republic Day', 0, '2025-2026', 'CCMADMIN');
+INSERT INTO dpcdsl.tblholiday VALUES (1, DATE '2026-01-26', 'Republic Day', 'CCMADMIN', DATE '2026-01-01', '2025-2026');
+INSERT INTO dpnsdl.tblholiday VALUES (1, DATE '2026-01-26', 'Republic Day', 'CCMADMIN', DATE '2026-01-01', '2025-2026');
+-- Add ("I") the holiday for the firms (L&D, menu index 1) or DP ids (CDSL 2, NSDL 3) of the comma-ended list, change
+-- its description ("U") or delete it ("D"). The date comes as dd/mm/yyyy, a second time for the depositories.
+CREATE PROCEDURE zensatro.sp_holidaymaster(OUT oresult varchar, IN icuact varchar, IN inmenuindex numeric, IN icfirmnumber varchar,
+  IN icfinancialyear varchar, IN icholidaydate varchar, IN icdescription varchar, IN icoparator varchar, IN inholidaymarket numeric,
+  IN icholidaydate2 varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  d date := to_date(icholidaydate, 'DD/MM/YYYY');
+  firms varchar[] := ARRAY(SELECT zensatro.ld_firmlist(icfirmnumber));
+BEGIN
+  IF cardinality(firms) = 0 THEN oresult := '97~~~~~Select a firm.'; RETURN; END IF;
+  IF inmenuindex = 1 THEN
+    IF icuact = 'I' THEN
+      IF EXISTS (SELECT 1 FROM ldbo.tblholidaymaster WHERE dholiday = d AND cfirmnumber = ANY (firms)) THEN
+        oresult := '98~~~~~Holiday already exists for the firm.'; RETURN;
+      END IF;
+      INSERT INTO ldbo.tblholidaymaster SELECT f, d, icdescription, coalesce(inholidaymarket, 0), icfinancialyear, icoparator FROM unnest(firms) f;
+    ELSIF icuact = 'U' THEN
+      UPDATE ldbo.tblholidaymaster SET cdescription = icdescription, nsegment = coalesce(inholidaymarket, nsegment), coperator = icoparator
+       WHERE dholiday = d AND cfirmnumber = ANY (firms);
+    ELSE
+      DELETE FROM ldbo.tblholidaymaster WHERE dholiday = d AND cfirmnumber = ANY (firms);
+    END IF;
+  ELSIF inmenuindex = 2 THEN
+    IF icuact = 'I' THEN
+      IF EXISTS (SELECT 1 FROM dpcdsl.tblholiday h JOIN dpcdsl.tblcompany c ON c.nfirmnumber = h.nfirmnumber
+                 WHERE h.dholidaydate = d AND c.ndpid::varchar = ANY (firms)) THEN
+        oresult := '98~~~~~Holiday already exists for the DP.'; RETURN;
+      END IF;
+      INSERT INTO dpcdsl.tblholiday SELECT c.nfirmnumber, d, icdescription, icoparator, current_date, icfinancialyear
+        FROM dpcdsl.tblcompany c WHERE c.ndpid::varchar = ANY (firms);
+    ELSIF icuact = 'U' THEN
+      UPDATE dpcdsl.tblholiday SET cholidaydescription = icdescription, coperator = icoparator, dlastmodifieddate = current_date
+       WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpcdsl.tblcompany WHERE ndpid::varchar = ANY (firms));
+    ELSE
+      DELETE FROM dpcdsl.tblholiday WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpcdsl.tblcompany WHERE ndpid::varchar = ANY (firms));
+    END IF;
+  ELSE
+    IF icuact = 'I' THEN
+      IF EXISTS (SELECT 1 FROM dpnsdl.tblholiday h JOIN dpnsdl.tblcompany c ON c.nfirmnumber = h.nfirmnumber
+                 WHERE h.dholidaydate = d AND c.cdpid = ANY (firms)) THEN
+        oresult := '98~~~~~Holiday already exists for the DP.'; RETURN;
+      END IF;
+      INSERT INTO dpnsdl.tblholiday SELECT c.nfirmnumber, d, icdescription, icoparator, current_date, icfinancialyear
+        FROM dpnsdl.tblcompany c WHERE c.cdpid = ANY (firms);
+    ELSIF icuact = 'U' THEN
+      UPDATE dpnsdl.tblholiday SET cholidaydescription = icdescription, coperator = icoparator, dlastmodifieddate = current_date
+       WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpnsdl.tblcompany WHERE cdpid = ANY (firms));
+    ELSE
+      DELETE FROM dpnsdl.tblholiday WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpnsdl.tblcompany WHERE cdpid = ANY (firms));
+    END IF;
+  END IF;
+  oresult := '99' || CASE icuact WHEN 'I' THEN 'Holiday Saved Successfully' WHEN 'U' THEN 'Holiday Updated Successfully' ELSE 'Holiday Deleted Successfully' END;
+END $$;
+
+-- NBFC POA slip book (frmldNbfcPoaslipbook): a client's POA slip books, for each ticked firm.
+CREATE TABLE ldbo.tblnbfcpoaslipbook (
+  cfirmnumber varchar(10), nfinancialyear numeric, cclientcode varchar(20), cdepository varchar(10), nbooknumber numeric,
+  nstartchequeno numeric, nendchequeno numeric, nentriesallowed numeric, ntotalpages numeric,
+  PRIMARY KEY (cfirmnumber, cclientcode, nbooknumber));
+-- The NBFC clients its client search lists (codes "In-..."): client 2601 of firms 1 and 2.
+INSERT INTO zensatro.ldfibs (firmnumber, code, oowncode, fibsacct, fibstype, ctermcode)
+  VALUES ('1', 'In-2601', '2601', 'SHARMA FINANCE', 'Client', 'T2601'), ('2', 'In-2601', '2601', 'SHARMA FINANCE', 'Client', 'T2601');
+CREATE PROCEDURE zensatro.sp_ldnbfcpoadetails(OUT oresult varchar, IN icfirmnumber varchar, IN infinancialyear numeric,
+  IN icclientcode varchar, IN icdepository varchar, IN inbooknumber numeric, IN instartchqnumber numeric, IN inendchqnumber numeric,
+  IN inentriesallowed numeric, IN intotalpages numeric, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms varchar[] := ARRAY(SELECT zensatro.ld_firmlist(icfirmnumber));
+BEGIN
+  IF icuact = 'I' THEN
+    IF inendchqnumber < instartchqnumber THEN oresult := '98~~~~~End number is below the start number.'; RETURN; END IF;
+    IF EXISTS (SELECT 1 FROM ldbo.tblnbfcpoaslipbook WHERE cclientcode = icclientcode AND nbooknumber = inbooknumber AND cfirmnumber = ANY (firms)) THEN
+      oresult := '98~~~~~Book already exists for the client.'; RETURN;
+    END IF;
+    INSERT INTO ldbo.tblnbfcpoaslipbook SELECT f, infinancialyear, icclientcode, icdepository, inbooknumber, instartchqnumber,
+      inendchqnumber, inentriesallowed, intotalpages FROM unnest(firms) f;
+    oresult := '99Slip Book Saved Successfully';
+  ELSIF icuact = 'U' THEN
+    UPDATE ldbo.tblnbfcpoaslipbook SET cdepository = icdepository, nstartchequeno = instartchqnumber, nendchequeno = inendchqnumber,
+           nentriesallowed = inentriesallowed, ntotalpages = intotalpages
+     WHERE cclientcode = icclientcode AND nbooknumber = inbooknumber AND (cardinality(firms) = 0 OR cfirmnumber = ANY (firms));
+    oresult := '99Slip Book Updated Successfully';
+  ELSE
+    DELETE FROM ldbo.tblnbfcpoaslipbook WHERE cclientcode = icclientcode AND nbooknumber = inbooknumber AND (cardinality(firms) = 0 OR cfirmnumber = ANY (firms));
+    oresult := '99Slip Book Deleted Successfully';
+  END IF;
+END $$;
+
+-- NSDL POA master (frmNSDLPOAmaster): a POA id of a DP, its status (A active, D de-active) and type (I individual,
+-- C corporate).
+CREATE TABLE zensatro.tblnsdlpoa (
+  cdpid varchar(10), cpoaid varchar(20), cpoastatus varchar(1), cpoaname varchar(100), cpoashortname varchar(30),
+  dactivationdate date, dclosuredate date, ntotalnoofsign numeric, nminnoofsign numeric, cstatuschangereason varchar(100),
+  cpoaidtype varchar(1), PRIMARY KEY (cdpid, cpoaid));
+CREATE PROCEDURE zensatro.sp_nsdlpoaidmaster(OUT oresult varchar, IN icuact varchar, IN icdpid varchar, IN icpoaid varchar,
+  IN icpoastatus varchar, IN icpoaname varchar, IN icpoashortname varchar, IN idactivationdate varchar, IN idclosuredate varchar,
+  IN intotalnoofsign numeric, IN inminnoofsign numeric, IN icstatuschangereason varchar, IN icpoatype varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  st varchar := CASE upper(trim(icpoastatus)) WHEN 'DE-ACTIVE' THEN 'D' ELSE 'A' END;
+  ty varchar := CASE upper(trim(icpoatype)) WHEN 'CORPORATE' THEN 'C' ELSE 'I' END;
+  da date := to_date(nullif(trim(idactivationdate), ''), 'DD/MM/YYYY');
+  dc date := to_date(nullif(trim(idclosuredate), ''), 'DD/MM/YYYY');
+BEGIN
+  IF icuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.tblnsdlpoa WHERE cdpid = icdpid AND cpoaid = icpoaid) THEN
+      oresult := '98~~~~~POA ID already exists for the DP.'; RETURN;
+    END IF;
+    INSERT INTO zensatro.tblnsdlpoa VALUES (icdpid, icpoaid, st, icpoaname, icpoashortname, da, dc, intotalnoofsign, inminnoofsign, icstatuschangereason, ty);
+    oresult := '99Record Saved Successfully';
+  ELSIF icuact = 'U' THEN
+    UPDATE zensatro.tblnsdlpoa SET cpoastatus = st, cpoaname = icpoaname, cpoashortname = icpoashortname, dactivationdate = da,
+           dclosuredate = dc, ntotalnoofsign = intotalnoofsign, nminnoofsign = inminnoofsign, cstatuschangereason = icstatuschangereason,
+           cpoaidtype = ty
+     WHERE cdpid = icdpid AND cpoaid = icpoaid;
+    oresult := '99Record Updated Successfully';
+  ELSE
+    DELETE FROM zensatro.tblnsdlpoa WHERE cdpid = icdpid AND cpoaid = icpoaid;
+    oresult := '99Record Deleted Successfully';
+  END IF;
+END $$;
+
+-- CDSL charges (frmCDSLCharges): the fee codes of a participant's fee structures (tblDpClFees) and the client fee
+-- structures (tblClFees, one row a fee code and period), the AMC schedules (category 33) and the output directory
+-- its fee file goes to.
+CREATE TABLE IF NOT EXISTS dpcdsl.tblgencat (ncatcd numeric, ccatdesc varchar(60));
+INSERT INTO dpcdsl.tblgencat VALUES (33, 'Yearly'), (33, 'Yearly Prorata'), (33, 'Half Yearly'), (33, 'Quarterly'), (33, 'Monthly');
+CREATE TABLE dpcdsl.tbldpclfees (nfeescode numeric, cfeesdescription varchar(60), nadditionalcharges numeric);
+INSERT INTO dpcdsl.tbldpclfees VALUES (1, 'Account Maintenance', 0), (2, 'Debit Transaction', 0);
+CREATE TABLE dpcdsl.tblclfees (
+  nfirmnumber numeric, cfeesmaincode varchar(10), cfeesdescription varchar(60), coperator varchar(30), namccode numeric,
+  csetasdefault varchar(1), choldingcheck varchar(1), nfeescode numeric, nfixedamount numeric, nminimum numeric, nmaximum numeric,
+  npercentage numeric, npercertificate numeric, nfreeinstructions numeric, cincludecdslchgsinrate varchar(1), dfromdate date, dtodate date);
+-- The template row that Add lists a fee code from: the fee codes' rows of the built-in structure 0 (fee code 0 is left out).
+INSERT INTO dpcdsl.tblclfees (nfirmnumber, cfeesmaincode, cfeesdescription, coperator, namccode, csetasdefault, choldingcheck, nfeescode, dfromdate, dtodate)
+  VALUES (1, 'STD', 'Standard', 'CCMADMIN', 0, 'Y', 'N', 0, DATE '1980-01-01', DATE '2999-12-31'),
+         (1, 'STD', 'Standard', 'CCMADMIN', 0, 'Y', 'N', 1, DATE '1980-01-01', DATE '2999-12-31'),
+         (1, 'STD', 'Standard', 'CCMADMIN', 0, 'Y', 'N', 2, DATE '1980-01-01', DATE '2999-12-31');
+CREATE VIEW dpcdsl.dba_directories AS SELECT 'CDSLOUTPUT'::varchar AS directory_name, 'SYS'::varchar AS owner, '/tmp/ccm/utl_file'::varchar AS directory_path;
+
+-- CDSL POA master (frmMasterPOA): the master POAs of a DP with their look-ups.
+CREATE TABLE IF NOT EXISTS dpcdsl.tblcustomerstatuslookup (ncustomerstatuscode numeric, ccustomerstatus varchar(50));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblcustomersubstatuslookup (ncustomerstatuscode numeric, ncustomersubstatuscode numeric, ccustomerstatus varchar(50));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblstatementfrequencylookup (nstatementfrequency numeric, cstatementdescription varchar(50));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblgeneralcategory (ncatcd numeric, ccatdesc varchar(60));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblstateslookup (cstatename varchar(50));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblexchangemaster (nexchangeid numeric, cexchangename varchar(60));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblcmmaster (ccmid varchar(20), ccmname varchar(100));
+INSERT INTO dpcdsl.tblcustomerstatuslookup VALUES (1, 'Individual'), (2, 'Corporate');
+INSERT INTO dpcdsl.tblcustomersubstatuslookup VALUES (1, 1, 'Individual Resident'), (2, 1, 'Corporate Domestic');
+INSERT INTO dpcdsl.tblstatementfrequencylookup VALUES (1, 'Monthly'), (2, 'Quarterly');
+INSERT INTO dpcdsl.tblgeneralcategory VALUES (4, 'MR'), (4, 'MS');
+INSERT INTO dpcdsl.tblstateslookup VALUES ('MAHARASHTRA'), ('KARNATAKA');
+CREATE TABLE zensatro.tblcdslmasterpoa (
+  ndpid numeric, cmasterpoaid varchar(20), cpoainternalrefid varchar(20), ncustomerstatuscode numeric, ncustomersubstatuscode numeric,
+  ncustomeroccupation numeric, cpoaname varchar(100));
+CREATE TABLE zensatro.tblcdslpoaasnames (ndpid numeric, nasnumber numeric, casname varchar(100));
+CREATE TABLE zensatro.tblcdslpoamultiplesigns (ndpid numeric, cpoainternalrefid varchar(20), cmasterpoaid varchar(20), nsignaturenumber numeric, cstatusflag varchar(1));
+CREATE TABLE zensatro.tblcdslpoacm (ndpid numeric, cmasterpoaid varchar(20), ccmid varchar(20));
+
+-- DECODE of a number against integer keys, without a default, as the holiday master (four pairs, its market segment)
+-- and the CDSL charges (fifteen pairs, the AMC schedule) name it.
+CREATE FUNCTION zensatro.decode(expr numeric, s1 integer, r1 text, s2 integer, r2 text, s3 integer, r3 text, s4 integer, r4 text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE expr WHEN s1 THEN r1 WHEN s2 THEN r2 WHEN s3 THEN r3 WHEN s4 THEN r4 END
+$$;
+CREATE FUNCTION zensatro.decode(expr numeric, s1 integer, r1 text, s2 integer, r2 text, s3 integer, r3 text, s4 integer, r4 text,
+  s5 integer, r5 text, s6 integer, r6 text, s7 integer, r7 text, s8 integer, r8 text, s9 integer, r9 text, s10 integer, r10 text,
+  s11 integer, r11 text, s12 integer, r12 text, s13 integer, r13 text, s14 integer, r14 text, s15 integer, r15 text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE expr WHEN s1 THEN r1 WHEN s2 THEN r2 WHEN s3 THEN r3 WHEN s4 THEN r4 WHEN s5 THEN r5 WHEN s6 THEN r6 WHEN s7 THEN r7
+    WHEN s8 THEN r8 WHEN s9 THEN r9 WHEN s10 THEN r10 WHEN s11 THEN r11 WHEN s12 THEN r12 WHEN s13 THEN r13 WHEN s14 THEN r14
+    WHEN s15 THEN r15 END
+$$;

@@ -1,0 +1,176 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The CDSL and NSDL masters (group B-CDSL-NSDL-masters), their POA half: the charges, holiday, NBFC POA slip book,
+' pledgee, POA category and POA masters and the automated e-mail screens, as frmMenu opens them for the seeded user
+' after an HO login, driven through their own toolbars against the local database (db/start.sh,
+' db/126_cdsl_nsdl_poa.sql). Needs an X display. The login, answering and toolbar helpers are OtherMastersTests'.
+Partial Public Class CdslNsdlMastersTests
+    Private Const PoaAny As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase
+
+    ''' <summary>A field or property of the screen by its name (the designers' controls are fields or WithEvents properties).</summary>
+    Private Shared Function PoaMember(target As Object, name As String) As Object
+        Dim p = target.GetType().GetProperty(name, PoaAny)
+        If p IsNot Nothing Then Return p.GetValue(target)
+        Dim t = target.GetType()
+        While t IsNot Nothing
+            Dim f = t.GetField(name, PoaAny Or Reflection.BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return f.GetValue(target)
+            t = t.BaseType
+        End While
+        Throw New MissingMemberException(target.GetType().Name, name)
+    End Function
+
+    ''' <summary>Clicks the menu item as the user does; gives the screen it opened (the newest child of that type) and what it showed.</summary>
+    Private Shared Function PoaOpened(menu As WindowsApplication1.frmMenu, item As String, screenName As String, ByRef shown As List(Of String)) As Form
+        Dim button As DevExpress.XtraBars.BarItem = PoaMember(menu, item)
+        shown = OtherMastersTests.Doing(Sub() button.PerformClick(), DialogResult.OK)
+        Return menu.MdiChildren.LastOrDefault(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed)
+    End Function
+
+    ''' <summary>Closes the screens a test left open and gives their menu items back, so the next test opens them afresh.</summary>
+    Private Shared Sub PoaLeave(menu As WindowsApplication1.frmMenu, ParamArray items As String())
+        For Each f In menu.MdiChildren
+            f.Dispose()
+        Next
+        For Each item In items
+            CType(PoaMember(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
+        Next
+    End Sub
+
+    ''' <summary>Runs the action and answers each window it shows as the user does: a message box with the button named
+    ''' reply (OK where it has none), the browse window by double-clicking the first row holding reply; gives each
+    ''' window's caption and text (the browse window's with the value it picked, the spreadsheet's with its cells).</summary>
+    Private Shared Function PoaReplying(reply As String, action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 250}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                   If LoginTests.StoppingThumbnails(f) Then Continue For
+                                   If TypeOf f Is WindowsApplication1.FrmCommonBrowse Then
+                                       Dim grid As DevExpress.XtraGrid.GridControl = f.Controls.Find("grconBrowse", True).Single()
+                                       Dim view = CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                                       Dim row = Enumerable.Range(0, view.RowCount).Where(Function(r) view.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Any(Function(c) CStr(view.GetRowCellValue(r, c)) = reply)).DefaultIfEmpty(-1).First()
+                                       shown.Add(f.Text & If(row < 0, "", ": " & reply))
+                                       If row < 0 Then f.Close() : Continue For
+                                       view.FocusedRowHandle = row
+                                       GetType(Control).GetMethod("OnDoubleClick", PoaAny).Invoke(grid.Controls.OfType(Of DataGridView)().Single(), {EventArgs.Empty})
+                                       Continue For
+                                   End If
+                                   If f.GetType().Name = "FrmSpreadSheet" Then
+                                       Dim sheet As DevExpress.Spreadsheet.Worksheet = CType(PoaMember(f, "SpreadsheetCtrl"), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
+                                       shown.Add(f.Text & ": " & String.Join("|", From r In Enumerable.Range(1, 20) From c In "ABCDEFGH" Select CStr(sheet.Cells(c & r).Value)))
+                                       f.Close()
+                                       Continue For
+                                   End If
+                                   Dim text = f.GetType().GetField("msgbox_text", PoaAny)?.GetValue(f)
+                                   shown.Add(f.Text & ": " & CStr(text))
+                                   Dim buttons = f.Controls.OfType(Of Button)().ToList()
+                                   Dim pick = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = reply), buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK"))
+                                   If pick IsNot Nothing Then pick.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+            Application.DoEvents()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    ''' <summary>Clicks the screen's toolbar button of that name (the screens built on FrmLdBase have it on their menu bar).</summary>
+    Private Shared Function PoaClick(screen As Form, button As String, Optional reply As String = "OK") As List(Of String)
+        Dim holder As Object = If(screen.GetType().GetProperty("mnuBarAutomate", PoaAny) IsNot Nothing, PoaMember(screen, "mnuBarAutomate"), screen)
+        Dim bar = CType(holder.GetType().GetProperties(PoaAny).First(Function(p) p.PropertyType Is GetType(DevExpress.XtraBars.BarManager)).GetValue(holder), DevExpress.XtraBars.BarManager)
+        Dim item = bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = button)
+        Assert.True(item.Enabled, button & " is disabled")
+        Return PoaReplying(reply, Sub() item.PerformClick())
+    End Function
+
+    ''' <summary>The rows the query gives, read as the program reads its tables.</summary>
+    Private Shared Function PoaRows(sql As String) As DataTable
+        Return OtherMastersTests.Rows(sql)
+    End Function
+
+    ''' <summary>Each menu item of the group's POA half opens its screen for the seeded user, with no message on the way, and
+    ''' leaves the item disabled while the screen is open.</summary>
+    <Theory>
+    <InlineData("mnuCDSLCharges", "frmCDSLCharges")>
+    <InlineData("mnunsdlcharges", "FrmNSDLCharges")>
+    <InlineData("mnuLDHolidayMaster", "frmHolidayMaster")>
+    <InlineData("mnuCDSLHolidayMaster", "frmHolidayMaster")>
+    <InlineData("mnuNSDLHolidayMaster", "frmHolidayMaster")>
+    <InlineData("mnuldNbfcPoaslipmast", "frmldNbfcPoaslipbook")>
+    <InlineData("mnuLDPledgeeMast", "frmLDPledgeeMaster")>
+    <InlineData("mnuLdPoaCategoryMaster", "FrmLdPOACategory")>
+    <InlineData("cdslpoa", "frmMasterPOA")>
+    <InlineData("nsdlpoa", "frmNSDLPOAmaster")>
+    Public Sub PoaMenuItemOpensItsScreen(item As String, screenName As String)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, item, screenName, shown)
+            Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
+            Assert.True(shown.Count = 0, String.Join(" | ", shown))
+            Assert.False(CType(PoaMember(menu, item), DevExpress.XtraBars.BarItem).Enabled)
+        Finally
+            PoaLeave(menu, item)
+        End Try
+    End Sub
+
+    ''' <summary>The CDSL and NSDL automated e-mail items open FrmCDSLAutoEmailFax (the L&D automated e-mail screen for the
+    ''' depository), named for its depository; its records' query is the hidden string table's (getLDAutomateEmail), so the
+    ''' program says so once; closing it gives the item back.</summary>
+    <Theory>
+    <InlineData("mnuCDSLAutomateEmail", "CDSL Automate Email")>
+    <InlineData("mnuNSDLAutomateEmail", "NSDL Automate Email")>
+    Public Sub AutomateEmailItemsOpenTheDepositorysAutomatedEmailScreen(item As String, caption As String)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, item, "FrmCDSLAutoEmailFax", shown)
+            Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
+            Assert.Equal(caption, screen.Text)
+            Assert.False(CType(PoaMember(menu, item), DevExpress.XtraBars.BarItem).Enabled)
+            PoaReplying("OK", Sub() screen.Close())
+            Assert.True(CType(PoaMember(menu, item), DevExpress.XtraBars.BarItem).Enabled)
+        Finally
+            PoaLeave(menu, item)
+        End Try
+    End Sub
+
+    ''' <summary>The POA category master through its toolbar: add a category for two firms and save, find it with Browse,
+    ''' change its name and save, delete it from its firms.</summary>
+    <Fact>
+    Public Sub PoaCategoryMasterAddsFindsChangesAndDeletesACategory()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "mnuLdPoaCategoryMaster", "FrmLdPOACategory", shown)
+            PoaClick(screen, "Add")
+            PoaMember(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+            PoaMember(screen, "ctxtCategoryCode").Text = "PC1"
+            PoaMember(screen, "ctxtCategoryName").Text = "Margin pledge"
+            PoaMember(screen, "dtxtMaxPoaBenefit").Text = "250000"
+            Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith("Saved Successfully."))
+            Assert.Equal({"1|Margin pledge|250000.00", "2|Margin pledge|250000.00"},
+                         PoaRows("select cfirmnumber, ccategoryname, nmaxpoabenefit from ldbo.tblpoacategory where ccategorycode = 'PC1' order by cfirmnumber").Rows.Cast(Of DataRow)().Select(Function(r) $"{r(0)}|{r(1)}|{r(2)}"))
+
+            PoaMember(screen, "ctxtCategoryName").Text = ""
+            Assert.Contains(PoaClick(screen, "Browse", "PC1"), Function(m) m.EndsWith(": PC1"))
+            Assert.Equal("Margin pledge", PoaMember(screen, "ctxtCategoryName").Text)
+
+            PoaClick(screen, "Edit")
+            PoaMember(screen, "ctxtCategoryName").Text = "Margin pledge POA"
+            Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith("Updated Successfully."))
+            Assert.Equal(2, PoaRows("select 1 from ldbo.tblpoacategory where ccategorycode = 'PC1' and ccategoryname = 'Margin pledge POA'").Rows.Count)
+
+            Assert.Contains(PoaClick(screen, "Delete", "Yes"), Function(m) m.EndsWith("Deleted Successfully."))
+            Assert.Equal(0, PoaRows("select 1 from ldbo.tblpoacategory where ccategorycode = 'PC1'").Rows.Count)
+        Finally
+            PoaLeave(menu, "mnuLdPoaCategoryMaster")
+        End Try
+    End Sub
+End Class
