@@ -58,13 +58,14 @@ INSERT INTO ldbo.tblholidaymaster VALUES ('1', DATE '2026-01-26', 'Republic Day'
 INSERT INTO dpcdsl.tblholiday VALUES (1, DATE '2026-01-26', 'Republic Day', 'CCMADMIN', DATE '2026-01-01', '2025-2026');
 INSERT INTO dpnsdl.tblholiday VALUES (1, DATE '2026-01-26', 'Republic Day', 'CCMADMIN', DATE '2026-01-01', '2025-2026');
 -- Add ("I") the holiday for the firms (L&D, menu index 1) or DP ids (CDSL 2, NSDL 3) of the comma-ended list, change
--- its description ("U") or delete it ("D"). The date comes as dd/mm/yyyy, a second time for the depositories.
+-- its description ("U") or delete it ("D"). The date comes as dd/mm/yyyy, a second time for the depositories. The
+-- screen shows a failure from its eighth character, a success from its third.
 CREATE PROCEDURE zensatro.sp_holidaymaster(OUT oresult varchar, IN icuact varchar, IN inmenuindex numeric, IN icfirmnumber varchar,
   IN icfinancialyear varchar, IN icholidaydate varchar, IN icdescription varchar, IN icoparator varchar, IN inholidaymarket numeric,
   IN icholidaydate2 varchar)
 LANGUAGE plpgsql AS $$
 DECLARE
-  d date := to_date(icholidaydate, 'DD/MM/YYYY');
+  d date := nullif(trim(icholidaydate), '')::timestamp::date;
   firms varchar[] := ARRAY(SELECT zensatro.ld_firmlist(icfirmnumber));
 BEGIN
   IF cardinality(firms) = 0 THEN oresult := '97~~~~~Select a firm.'; RETURN; END IF;
@@ -147,11 +148,13 @@ BEGIN
 END $$;
 
 -- NSDL POA master (frmNSDLPOAmaster): a POA id of a DP, its status (A active, D de-active) and type (I individual,
--- C corporate).
+-- C corporate). The screen shows the result from its third character.
 CREATE TABLE zensatro.tblnsdlpoa (
   cdpid varchar(10), cpoaid varchar(20), cpoastatus varchar(1), cpoaname varchar(100), cpoashortname varchar(30),
   dactivationdate date, dclosuredate date, ntotalnoofsign numeric, nminnoofsign numeric, cstatuschangereason varchar(100),
   cpoaidtype varchar(1), PRIMARY KEY (cdpid, cpoaid));
+-- The screen opens on the first POA id, which its save shows again.
+INSERT INTO zensatro.tblnsdlpoa VALUES ('IN300100', 'POA0001', 'A', 'Default Clearing POA', 'DEFAULT', DATE '2025-04-01', NULL, 1, 1, NULL, 'C');
 CREATE PROCEDURE zensatro.sp_nsdlpoaidmaster(OUT oresult varchar, IN icuact varchar, IN icdpid varchar, IN icpoaid varchar,
   IN icpoastatus varchar, IN icpoaname varchar, IN icpoashortname varchar, IN idactivationdate varchar, IN idclosuredate varchar,
   IN intotalnoofsign numeric, IN inminnoofsign numeric, IN icstatuschangereason varchar, IN icpoatype varchar)
@@ -159,12 +162,12 @@ LANGUAGE plpgsql AS $$
 DECLARE
   st varchar := CASE upper(trim(icpoastatus)) WHEN 'DE-ACTIVE' THEN 'D' ELSE 'A' END;
   ty varchar := CASE upper(trim(icpoatype)) WHEN 'CORPORATE' THEN 'C' ELSE 'I' END;
-  da date := to_date(nullif(trim(idactivationdate), ''), 'DD/MM/YYYY');
-  dc date := to_date(nullif(trim(idclosuredate), ''), 'DD/MM/YYYY');
+  da date := nullif(trim(idactivationdate), '')::timestamp::date;
+  dc date := nullif(trim(idclosuredate), '')::timestamp::date;
 BEGIN
   IF icuact = 'I' THEN
     IF EXISTS (SELECT 1 FROM zensatro.tblnsdlpoa WHERE cdpid = icdpid AND cpoaid = icpoaid) THEN
-      oresult := '98~~~~~POA ID already exists for the DP.'; RETURN;
+      oresult := '98POA ID already exists for the DP.'; RETURN;
     END IF;
     INSERT INTO zensatro.tblnsdlpoa VALUES (icdpid, icpoaid, st, icpoaname, icpoashortname, da, dc, intotalnoofsign, inminnoofsign, icstatuschangereason, ty);
     oresult := '99Record Saved Successfully';

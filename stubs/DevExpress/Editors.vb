@@ -975,6 +975,17 @@ Namespace DevExpress.XtraEditors
             Return Joined()
         End Function
 
+        ''' <summary>Text set by code checks the items it names at once (typed text does when the box is left).</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+                CommitText()
+            End Set
+        End Property
+
         Protected Overrides Function DisplayText(value As Object) As String
             Return String.Join(Properties.SeparatorChar & " ", Properties.Items.Where(Function(i) i.Checked).Select(Function(i) i.ToString()))
         End Function

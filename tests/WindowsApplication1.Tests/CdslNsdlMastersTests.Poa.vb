@@ -173,4 +173,130 @@ Partial Public Class CdslNsdlMastersTests
             PoaLeave(menu, "mnuLdPoaCategoryMaster")
         End Try
     End Sub
+
+    ''' <summary>The L&D holiday master through its toolbar: a holiday without its firm gets the screen's own message; with
+    ''' two firms it saves, Browse finds it, Edit changes its description, Delete removes it from its firms.</summary>
+    <Fact>
+    Public Sub LdHolidayMasterAddsFindsChangesAndDeletesAHoliday()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "mnuLDHolidayMaster", "frmHolidayMaster", shown)
+            Assert.Equal("LD Holiday Master", screen.Text)
+            ' The seeded holiday is shown.
+            Assert.Equal("Republic Day", PoaMember(screen, "ctxtDescription").Text)
+
+            PoaClick(screen, "Add")
+            PoaMember(screen, "ddpHolidayDate").EditValue = New Date(2026, 8, 15)
+            PoaMember(screen, "ctxtDescription").Text = "Independence Day"
+            PoaMember(screen, "leHolidayMarket").EditValue = 1
+            Assert.Contains("ZENSATRO - LD Holiday Master: Firm number not be left blank", PoaClick(screen, "Save", "Yes"))
+            PoaMember(screen, "ccboFirmnumber").EditValue = "1, 2"
+            Assert.Contains("ZENSATRO - LD Holiday Master: Holiday Saved Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal({"1|Independence Day|1", "2|Independence Day|1"},
+                         PoaRows("select cfirmnumber, cdescription, nsegment from ldbo.tblholidaymaster where dholiday = date '2026-08-15' order by cfirmnumber").Rows.Cast(Of DataRow)().Select(Function(r) $"{r(0)}|{r(1)}|{r(2)}"))
+
+            Assert.Contains(PoaClick(screen, "Browse", "Republic Day"), Function(m) m.EndsWith(": Republic Day"))
+            Assert.Equal("Republic Day", PoaMember(screen, "ctxtDescription").Text)
+            Assert.Contains(PoaClick(screen, "Browse", "Independence Day"), Function(m) m.EndsWith(": Independence Day"))
+            Assert.Equal("Independence Day", PoaMember(screen, "ctxtDescription").Text)
+            ' The firm of the row picked is ticked.
+            Assert.Equal("1", CStr(PoaMember(screen, "ccboFirmnumber").EditValue))
+
+            PoaClick(screen, "Edit")
+            PoaMember(screen, "ctxtDescription").Text = "Independence Day holiday"
+            Assert.Contains("ZENSATRO - LD Holiday Master: Holiday Updated Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal(1, PoaRows("select 1 from ldbo.tblholidaymaster where dholiday = date '2026-08-15' and cdescription = 'Independence Day holiday' and cfirmnumber = '1'").Rows.Count)
+
+            ' Delete removes the holiday of the firm shown.
+            Dim firm = CStr(PoaMember(screen, "ccboFirmnumber").EditValue)
+            Assert.Equal("15/08/2026", CDate(PoaMember(screen, "ddpHolidayDate").EditValue).ToString("dd/MM/yyyy"))
+            Assert.Contains("ZENSATRO - LD Holiday Master: Holiday Deleted Successfully", PoaClick(screen, "Delete", "Yes"))
+            Assert.Equal(1, PoaRows("select 1 from ldbo.tblholidaymaster where dholiday = date '2026-08-15'").Rows.Count)
+            Assert.Equal(0, PoaRows($"select 1 from ldbo.tblholidaymaster where dholiday = date '2026-08-15' and cfirmnumber = '{firm}'").Rows.Count)
+        Finally
+            PoaLeave(menu, "mnuLDHolidayMaster")
+            PoaRows("delete from ldbo.tblholidaymaster where dholiday = date '2026-08-15'")
+        End Try
+    End Sub
+
+    ''' <summary>The NSDL POA master through its toolbar: add a POA id for the DP and save, find it with Browse, change
+    ''' its name, delete it.</summary>
+    <Fact>
+    Public Sub NsdlPoaMasterAddsFindsChangesAndDeletesAPoaId()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "nsdlpoa", "frmNSDLPOAmaster", shown)
+            PoaClick(screen, "Add")
+            PoaMember(screen, "leDPID").EditValue = "IN300100"
+            PoaMember(screen, "ctxtPOAID").Text = "POA2601"
+            PoaMember(screen, "cmbStatus").Text = "ACTIVE"
+            PoaMember(screen, "cmbPOAIDtype").Text = "CORPORATE"
+            PoaMember(screen, "ctxtDescription").Text = "Sharma Finance POA"
+            PoaMember(screen, "ctxtShortname").Text = "SHARMA"
+            PoaMember(screen, "dactivedate").EditValue = New Date(2026, 4, 1)
+            PoaMember(screen, "nctxtTotalSign").Text = "2"
+            PoaMember(screen, "nctxtMinSign").Text = "1"
+            Assert.Contains("ZENSATRO - NSDL POA master: Record Saved Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal("A|C|Sharma Finance POA|2|1|2026-04-01",
+                         PoaRows("select cpoastatus, cpoaidtype, cpoaname, ntotalnoofsign, nminnoofsign, to_char(dactivationdate, 'YYYY-MM-DD') from tblnsdlpoa where cdpid = 'IN300100' and cpoaid = 'POA2601'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
+
+            PoaMember(screen, "ctxtDescription").Text = ""
+            Assert.Contains(PoaClick(screen, "Browse", "POA2601"), Function(m) m.EndsWith(": POA2601"))
+            Assert.Equal("Sharma Finance POA", PoaMember(screen, "ctxtDescription").Text, ignoreCase:=True)
+
+            PoaClick(screen, "Edit")
+            PoaMember(screen, "ctxtDescription").Text = "Sharma Finance Ltd POA"
+            Assert.Contains("ZENSATRO - NSDL POA master: Record Updated Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal(1, PoaRows("select 1 from tblnsdlpoa where cpoaid = 'POA2601' and cpoaname = 'Sharma Finance Ltd POA'").Rows.Count)
+
+            ' After a save the screen shows the POA id it opened on; the user finds this one again to delete it.
+            Assert.Equal("POA0001", PoaMember(screen, "ctxtPOAID").Text)
+            PoaClick(screen, "Browse", "POA2601")
+            Assert.Contains("ZENSATRO - NSDL POA master: Record Deleted Successfully", PoaClick(screen, "Delete", "Yes"))
+            Assert.Equal(1, PoaRows("select 1 from tblnsdlpoa where cpoaid = 'POA0001'").Rows.Count)
+            Assert.Equal(0, PoaRows("select 1 from tblnsdlpoa where cpoaid = 'POA2601'").Rows.Count)
+        Finally
+            PoaLeave(menu, "nsdlpoa")
+        End Try
+    End Sub
+
+    ''' <summary>The NBFC POA slip book through its toolbar: a book of the NBFC client for two firms saves, Browse finds it,
+    ''' Edit changes its entries allowed, Delete removes it.</summary>
+    <Fact>
+    Public Sub NbfcPoaSlipBookAddsFindsChangesAndDeletesABook()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "mnuldNbfcPoaslipmast", "frmldNbfcPoaslipbook", shown)
+            PoaClick(screen, "Add")
+            PoaMember(screen, "ccboFirmnumber").EditValue = "1, 2"
+            PoaMember(screen, "ctxtClientCode").Text = "2601"
+            PoaMember(screen, "leDepository").EditValue = "CDSL"
+            PoaMember(screen, "ctxtBookNo").Text = "7"
+            PoaMember(screen, "ctxtStartCheque").Text = "101"
+            PoaMember(screen, "ctxtEndCheque").Text = "150"
+            PoaMember(screen, "ctxtEntriesAllowed").Text = "5"
+            Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith("Slip Book Saved Successfully"))
+            Assert.Equal({"1|CDSL|101|150|50", "2|CDSL|101|150|50"},
+                         PoaRows("select cfirmnumber, cdepository, nstartchequeno, nendchequeno, ntotalpages from ldbo.tblnbfcpoaslipbook where cclientcode = '2601' and nbooknumber = 7 order by cfirmnumber").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+
+            Assert.Contains(PoaClick(screen, "Browse", "2601"), Function(m) m.EndsWith(": 2601"))
+            Assert.Equal("7", PoaMember(screen, "ctxtBookNo").Text)
+
+            PoaClick(screen, "Edit")
+            PoaMember(screen, "ctxtEntriesAllowed").Text = "9"
+            Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith("Slip Book Updated Successfully"))
+            ' The book of the firm shown changes.
+            Assert.Equal({"1|9", "2|5"}, PoaRows("select cfirmnumber, nentriesallowed from ldbo.tblnbfcpoaslipbook where cclientcode = '2601' order by cfirmnumber").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+
+            ' Delete removes the book of the firm shown.
+            Assert.Contains(PoaClick(screen, "Delete", "Yes"), Function(m) m.EndsWith("Slip Book Deleted Successfully"))
+            Assert.Equal({"2"}, PoaRows("select cfirmnumber from ldbo.tblnbfcpoaslipbook where cclientcode = '2601'").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        Finally
+            PoaLeave(menu, "mnuldNbfcPoaslipmast")
+            PoaRows("delete from ldbo.tblnbfcpoaslipbook where cclientcode = '2601'")
+        End Try
+    End Sub
 End Class
