@@ -36,14 +36,8 @@ BEGIN
   END IF;
 END $$;
 
--- The depositories' firms: the CDSL firm 1 is DP 12012300, the NSDL firm 1 is DP IN300100.
-CREATE TABLE IF NOT EXISTS dpcdsl.tblcompany (nfirmnumber numeric, ndpid numeric);
-ALTER TABLE dpcdsl.tblcompany ADD COLUMN IF NOT EXISTS nfirmnumber numeric, ADD COLUMN IF NOT EXISTS ndpid numeric;
-INSERT INTO dpcdsl.tblcompany (nfirmnumber, ndpid) SELECT 1, 12012300 WHERE NOT EXISTS (SELECT 1 FROM dpcdsl.tblcompany WHERE nfirmnumber = 1);
-CREATE TABLE IF NOT EXISTS dpnsdl.tblcompany (nfirmnumber numeric, cdpid varchar(10));
-ALTER TABLE dpnsdl.tblcompany ADD COLUMN IF NOT EXISTS nfirmnumber numeric, ADD COLUMN IF NOT EXISTS cdpid varchar(10);
-INSERT INTO dpnsdl.tblcompany (nfirmnumber, cdpid) SELECT 1, 'IN300100' WHERE NOT EXISTS (SELECT 1 FROM dpnsdl.tblcompany WHERE nfirmnumber = 1);
-INSERT INTO dpcdsl.tblcompanymaster (ndpid, nfirmnumber) SELECT 12012300, 1 WHERE NOT EXISTS (SELECT 1 FROM dpcdsl.tblcompanymaster WHERE ndpid = 12012300);
+-- The depositories' firms are db/125's views of tblcompany: the firm 1 is CDSL DP 12345678 and NSDL DP IN300000 (db/121).
+INSERT INTO dpcdsl.tblcompanymaster (ndpid, nfirmnumber) SELECT 12345678, 1 WHERE NOT EXISTS (SELECT 1 FROM dpcdsl.tblcompanymaster WHERE ndpid = 12345678);
 
 -- Holiday master (frmHolidayMaster): the L&D firms' holidays by market segment (0 all, 1 capital, 2 commodity,
 -- 3 currency), the CDSL and NSDL participants' holidays by firm.
@@ -154,7 +148,7 @@ CREATE TABLE zensatro.tblnsdlpoa (
   dactivationdate date, dclosuredate date, ntotalnoofsign numeric, nminnoofsign numeric, cstatuschangereason varchar(100),
   cpoaidtype varchar(1), PRIMARY KEY (cdpid, cpoaid));
 -- The screen opens on the first POA id, which its save shows again.
-INSERT INTO zensatro.tblnsdlpoa VALUES ('IN300100', 'POA0001', 'A', 'Default Clearing POA', 'DEFAULT', DATE '2025-04-01', NULL, 1, 1, NULL, 'C');
+INSERT INTO zensatro.tblnsdlpoa VALUES ('IN300000', 'POA0001', 'A', 'Default Clearing POA', 'DEFAULT', DATE '2025-04-01', NULL, 1, 1, NULL, 'C');
 CREATE PROCEDURE zensatro.sp_nsdlpoaidmaster(OUT oresult varchar, IN icuact varchar, IN icdpid varchar, IN icpoaid varchar,
   IN icpoastatus varchar, IN icpoaname varchar, IN icpoashortname varchar, IN idactivationdate varchar, IN idclosuredate varchar,
   IN intotalnoofsign numeric, IN inminnoofsign numeric, IN icstatuschangereason varchar, IN icpoatype varchar)

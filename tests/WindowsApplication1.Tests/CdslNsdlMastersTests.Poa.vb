@@ -229,7 +229,7 @@ Partial Public Class CdslNsdlMastersTests
             Dim shown As List(Of String) = Nothing
             Dim screen = PoaOpened(menu, "nsdlpoa", "frmNSDLPOAmaster", shown)
             PoaClick(screen, "Add")
-            PoaMember(screen, "leDPID").EditValue = "IN300100"
+            PoaMember(screen, "leDPID").EditValue = "IN300000"
             PoaMember(screen, "ctxtPOAID").Text = "POA2601"
             PoaMember(screen, "cmbStatus").Text = "ACTIVE"
             PoaMember(screen, "cmbPOAIDtype").Text = "CORPORATE"
@@ -240,7 +240,7 @@ Partial Public Class CdslNsdlMastersTests
             PoaMember(screen, "nctxtMinSign").Text = "1"
             Assert.Contains("ZENSATRO - NSDL POA master: Record Saved Successfully", PoaClick(screen, "Save", "Yes"))
             Assert.Equal("A|C|Sharma Finance POA|2|1|2026-04-01",
-                         PoaRows("select cpoastatus, cpoaidtype, cpoaname, ntotalnoofsign, nminnoofsign, to_char(dactivationdate, 'YYYY-MM-DD') from tblnsdlpoa where cdpid = 'IN300100' and cpoaid = 'POA2601'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
+                         PoaRows("select cpoastatus, cpoaidtype, cpoaname, ntotalnoofsign, nminnoofsign, to_char(dactivationdate, 'YYYY-MM-DD') from tblnsdlpoa where cdpid = 'IN300000' and cpoaid = 'POA2601'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
 
             PoaMember(screen, "ctxtDescription").Text = ""
             Assert.Contains(PoaClick(screen, "Browse", "POA2601"), Function(m) m.EndsWith(": POA2601"))
