@@ -66,6 +66,9 @@ Namespace Global
         Public Function gctext(ByVal n As Integer) As String
             Return StringTable.GetString(n)
         End Function
+        Public Function gnc(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
         Public Function DecodeString(ByVal n As Integer) As String
             Return StringTable.GetString(n)
         End Function
@@ -184,6 +187,12 @@ Namespace Global
     ''' <summary>The L&D scrip company master reads its messages as _LDMasterMsg.GetMessage(n): the string at offset n.</summary>
     Public NotInheritable Class _LDMasterMsg
         Public Shared Function GetMessage(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
+    ''' <summary>The NSDL charges screen's designer reads its captions and names as StringDecryptor.Decrypt(n): the string at offset n.</summary>
+    Public NotInheritable Class StringDecryptor
+        Public Shared Function Decrypt(ByVal n As Integer) As String
             Return StringTable.GetString(n)
         End Function
     End Class
