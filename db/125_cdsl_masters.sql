@@ -405,3 +405,53 @@ BEGIN
     oresult := '99Record Deleted Successfully';
   END IF;
 END $$;
+
+-- Courier master (FrmCDSLCourierMaster, CDSL and NSDL): a courier with its contact details in the back office's
+-- tblcourier and tblcourierdtl.
+CREATE FUNCTION zensatro.save_dp_courier(s text, iccouriercode varchar, iccouriername varchar, iccourieraddress1 varchar,
+  iccourieraddress2 varchar, iccourieraddress3 varchar, iccouriercity varchar, iccourierstate varchar, iccouriercountry varchar,
+  iccourierzip varchar, iccourierphone1 varchar, iccourierphone2 varchar, iccourierfax varchar, iccourieremail varchar,
+  iccouriercontactpersonname varchar, iccouriercontactpersondesg varchar, icuact varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  n integer;
+BEGIN
+  IF icuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblcourier WHERE ccouriercode = $1', s) INTO n USING iccouriercode;
+    IF n > 0 THEN RETURN 'ORA-20001: Courier Code ' || iccouriercode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblcourier (ccouriercode, ccouriername) VALUES ($1, $2)', s) USING iccouriercode, iccouriername;
+  ELSIF icuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblcourier SET ccouriername = $2 WHERE ccouriercode = $1', s) USING iccouriercode, iccouriername;
+  END IF;
+  EXECUTE format('DELETE FROM %I.tblcourierdtl WHERE ccouriercode = $1', s) USING iccouriercode;
+  IF icuact = 'D' THEN
+    EXECUTE format('DELETE FROM %I.tblcourier WHERE ccouriercode = $1', s) USING iccouriercode;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  EXECUTE format('INSERT INTO %I.tblcourierdtl (ccouriercode, ccourieraddress1, ccourieraddress2, ccourieraddress3, ccouriercity,
+    ccourierstate, ccouriercountry, ccourierzip, ccourierphone1, ccourierphone2, ccourierfax, ccourieremail, ccouriercontactpersonname,
+    ccouriercontactpersondesg) VALUES ($1, $2, $3, $4, $5, $6, $7, $8, $9, $10, $11, $12, $13, $14)', s)
+    USING iccouriercode, iccourieraddress1, iccourieraddress2, iccourieraddress3, iccouriercity, iccourierstate, iccouriercountry,
+      iccourierzip, iccourierphone1, iccourierphone2, iccourierfax, iccourieremail, iccouriercontactpersonname, iccouriercontactpersondesg;
+  RETURN CASE icuact WHEN 'I' THEN '99~Record Saved Successfully' ELSE '99~Record Updated Successfully' END;
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslcouriermast(OUT oresult varchar, IN iccouriercode varchar, IN iccouriername varchar,
+  IN iccourieraddress1 varchar, IN iccourieraddress2 varchar, IN iccourieraddress3 varchar, IN iccouriercity varchar, IN iccourierstate varchar,
+  IN iccouriercountry varchar, IN iccourierzip varchar, IN iccourierphone1 varchar, IN iccourierphone2 varchar, IN iccourierfax varchar,
+  IN iccourieremail varchar, IN iccouriercontactpersonname varchar, IN iccouriercontactpersondesg varchar, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_courier('dpcdsl', iccouriercode, iccouriername, iccourieraddress1, iccourieraddress2, iccourieraddress3,
+    iccouriercity, iccourierstate, iccouriercountry, iccourierzip, iccourierphone1, iccourierphone2, iccourierfax, iccourieremail,
+    iccouriercontactpersonname, iccouriercontactpersondesg, icuact);
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlcouriermast(OUT oresult varchar, IN iccouriercode varchar, IN iccouriername varchar,
+  IN iccourieraddress1 varchar, IN iccourieraddress2 varchar, IN iccourieraddress3 varchar, IN iccouriercity varchar, IN iccourierstate varchar,
+  IN iccouriercountry varchar, IN iccourierzip varchar, IN iccourierphone1 varchar, IN iccourierphone2 varchar, IN iccourierfax varchar,
+  IN iccourieremail varchar, IN iccouriercontactpersonname varchar, IN iccouriercontactpersondesg varchar, IN icuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_courier('dpnsdl', iccouriercode, iccouriername, iccourieraddress1, iccourieraddress2, iccourieraddress3,
+    iccouriercity, iccourierstate, iccouriercountry, iccourierzip, iccourierphone1, iccourierphone2, iccourierfax, iccourieremail,
+    iccouriercontactpersonname, iccouriercontactpersondesg, icuact);
+END $$;

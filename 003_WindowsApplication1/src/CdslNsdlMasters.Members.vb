@@ -229,7 +229,7 @@ Partial Public Class FrmCDSLCourierMaster
     Private Const C_TblCDSLMSTCOURIER As String = "tblcourier@"
     Private Const gTblRPTDETAILS As String = "cmcdsllink"
     Private Const gTblRptTempDetails As String = "cmnsdllink"
-    Private Const C_ColCDSLCRMRCRSName As String = "Code"
+    Private Const C_ColCDSLCRMRCRSName As String = "ccouriercode"
     Private Const C_ColCDSLCOURNAME As String = "Name"
     Private Const C_ColCDSLCOURCONADD1 As String = "Address1"
     Private Const C_ColCDSLCOURCONADD2 As String = "Address2"

@@ -396,4 +396,26 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>The CDSL and NSDL courier master saves a courier with its contact details (its list and record queries
+    ''' are TORVEDOR's hidden strings, so it shows no saved courier to change or delete).</summary>
+    <Theory>
+    <InlineData("mnuCDSLCourierMaster", "dpcdsl")>
+    <InlineData("mnuNSDLCourierMaster", "dpnsdl")>
+    Public Sub CourierMasterSavesACourier(item As String, schema As String)
+        Dim opened = OtherMastersTests.Opened(item, "FrmCDSLCourierMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Type(screen, "ctxtCode", "CR1")
+            OtherMastersTests.Type(screen, "ctxtName", "Blue Dart")
+            OtherMastersTests.Type(screen, "ctxtAdd1", "Andheri East")
+            OtherMastersTests.Type(screen, "ntxtPincode", "400069")
+            OtherMastersTests.Type(screen, "ctxtContactPerson", "R Iyer")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblcourier c join " & schema & ".tblcourierdtl d on d.ccouriercode = c.ccouriercode where c.ccouriercode = 'CR1' and c.ccouriername = 'Blue Dart' and d.ccouriercontactpersonname = 'R Iyer'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
