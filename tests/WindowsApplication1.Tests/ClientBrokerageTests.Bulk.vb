@@ -9,12 +9,13 @@ Partial Public Class ClientBrokerageTests
     ''' <summary>
     ''' The screen opens on the authorised customers; a firm brings its branches and exchanges, Refresh lists the branch's
     ''' clients, a client list file ticks its clients, Save with no client ticked or with shares over 100 is refused, and after
-    ''' Edit a sub-broker's shares for the ticked exchange are transmitted, kept for each client of the branch.
+    ''' Edit a sub-broker's shares for the ticked exchange are transmitted, kept for each client of the branch; Exit closes it.
     ''' </summary>
     <Fact>
     Public Sub BulkSubBrokerageTransmitsASubBrokersSharesForTheBranchsClients()
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu("mnuSubBrokVariation", shown)
+        Dim menu = CType(screen.MdiParent, WindowsApplication1.frmMenu)
         Dim list = IO.Path.GetTempFileName()
         Try
             Assert.Equal("frmBulkSubBrokerage", screen.GetType().Name)
@@ -70,9 +71,15 @@ Partial Public Class ClientBrokerageTests
             Dim kept = OtherMastersTests.Rows("select client_code, client_sub_broker, njobbing, ndelivery from zensatro_t_commission_subbroker_hist where firm_id = 'F01' and exchange_code = 'BSE' and broker_level = 1 and dvalidto is null order by client_code")
             Assert.Equal({"CB2471:SB2401:40:30", "CB2472:SB2401:40:30", "CB2473:SB2401:40:30"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r(0), r(1), CDec(r(2)), CDec(r(3)))).ToArray())
             Assert.True(Field(Of SimpleButton)(screen, "btnTransmitInLD").Enabled)
+            ' Exit asks first, then closes the screen.
+            Assert.Single(OtherMastersTests.Doing(Sub() Field(Of SimpleButton)(screen, "cmdexit").PerformClick()))
+            Assert.False(screen.Visible)
         Finally
             IO.File.Delete(list)
-            Close(screen)
+            LoginTests.Answering(Sub()
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
         End Try
     End Sub
 
