@@ -19,6 +19,7 @@ Partial Public Class FrmLDISINMaster
         mdtCheckList = objDT_ISINMaster
         AddHandler Me.Load, AddressOf FrmLDISINMaster_Load
         AddHandler Me.KeyDown, AddressOf FrmLDISIN_KeyDown
+        AddHandler Me.FormClosing, AddressOf FrmLDISINMaster_FormClosing
         AddHandler LDBarManager.ItemClick, AddressOf tlbISINMaster_ItemClick
         AddHandler dnFillDisplay.ButtonClick, AddressOf dnFillDisplay_ButtonClick
         AddHandler grVwFirm.FocusedRowChanged, AddressOf grVwFirm_FocusedRowChanged
@@ -38,6 +39,12 @@ Partial Public Class FrmLDISINMaster
         Catch ex As Exception
             WriteToErrorLogFile(ex, Me)
         End Try
+    End Sub
+
+    ' The form closes only through its toolbar's Close, which sets ActionF12 (as the other L&D masters close only through
+    ' their Exit).
+    Private Sub FrmLDISINMaster_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        If Not ActionF12 Then e.Cancel = True
     End Sub
 
     ' The toolbar's actions, under the names the dispatch calls them by.

@@ -616,7 +616,7 @@ Public Class LdOtherMastersTests
     End Sub
 
     ''' <summary>The ISIN master (another program's screen) opens from its menu item with its toolbar; its list and records
-    ''' come from the L&D query builder's hidden strings. Its Close asks and gives the menu item back.</summary>
+    ''' come from the L&D query builder's hidden strings. Only its Close closes it, asking first, and gives the menu item back.</summary>
     <Fact>
     Public Sub IsinMasterOpensFromItsMenuItemAndCloses()
         Dim menu = LoggedInMenu()
@@ -629,6 +629,9 @@ Public Class LdOtherMastersTests
             Dim bar As DevExpress.XtraBars.BarManager = Member(screen, "LDBarManager")
             Assert.Equal({"New", "Edit", "Save", "View", "Report", "Refresh", "Close"}, bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Select(Function(i) i.Name).ToArray())
             Assert.False(CType(Member(menu, "mnuLDISINMaster"), DevExpress.XtraBars.BarItem).Enabled)
+            ' Only its toolbar's Close closes it.
+            Answering(Sub() screen.Close())
+            Assert.False(screen.IsDisposed)
             Dim closing = Toolbar(bar, "Close", "Yes")
             Assert.True(screen.IsDisposed AndAlso CType(Member(menu, "mnuLDISINMaster"), DevExpress.XtraBars.BarItem).Enabled, String.Join(" | ", shown) & " || " & String.Join(" | ", closing))
         Finally
