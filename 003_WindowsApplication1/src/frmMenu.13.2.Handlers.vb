@@ -13,58 +13,6 @@ Imports CCMDPBase
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuCDSLDebarredEntityMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLDebarredEntityMast.ItemClick
-        MainformDisplay()
-        ' Forms built with New get their depository through DpDetail. Each click makes a fresh
-        ' instance, and disabling the item is what stops a second one from opening. The local
-        ' variable goes out of scope, but the shown MDI child stays in the application's open
-        ' forms.
-        Dim objCDSLDebarredEntity As New FrmCDSLDebarredEntityMaster(New DpDetail(Depository.CDSL))
-        objCDSLDebarredEntity.MdiParent = Me
-        objCDSLDebarredEntity.Show()
-        mnuCDSLDebarredEntityMast.Enabled = False
-    End Sub
-
-    Private Sub mnuCDSLDepositoryMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLDepositoryMaster.ItemClick
-        MainformDisplay()
-        Dim objCDSLDepositoryMaster As New FrmCDSLDepositoryMaster(New DpDetail(Depository.CDSL))
-        objCDSLDepositoryMaster.MdiParent = Me
-        objCDSLDepositoryMaster.Show()
-        mnuCDSLDepositoryMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLDebarredMaster_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLDebarredMaster.ItemClick
-        MainformDisplay()
-        ' The NSDL debarred screen reuses the CDSL form class. The depository passed in DpDetail
-        ' is the only difference from the CDSL item.
-        Dim objCDSLDebarredEntity As New FrmCDSLDebarredEntityMaster(New DpDetail(Depository.NSDL))
-        objCDSLDebarredEntity.MdiParent = Me
-        objCDSLDebarredEntity.Show()
-        mnuNSDLDebarredMaster.Enabled = False
-    End Sub
-
-    ''' <summary>
-    ''' The method name does not match the item. The Handles clause ties it to
-    ''' mnuCDSLDebarredEntityMaster, a second item that opens its own CDSL debarred form, separate
-    ''' from mnuCDSLDebarredEntityMast.
-    ''' </summary>
-    Private Sub mnuCDSLDebarredEntityMast1_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLDebarredEntityMaster.ItemClick
-
-        MainformDisplay()
-        Dim objCDSLDebarredEntity As New FrmCDSLDebarredEntityMaster(New DpDetail(Depository.CDSL))
-        objCDSLDebarredEntity.MdiParent = Me
-        objCDSLDebarredEntity.Show()
-        mnuCDSLDebarredEntityMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuCDSLSmsProvider_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLSmsProvider.ItemClick
-        MainformDisplay()
-        Dim objCDSLSmsProvider As New FrmCDSLSmsProvider(New DpDetail(Depository.CDSL))
-        objCDSLSmsProvider.MdiParent = Me
-        objCDSLSmsProvider.Show()
-        mnuCDSLSmsProvider.Enabled = False
-    End Sub
-
     Private Sub mnuCDSLVoucherSeries_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLVoucherSeries.ItemClick
         MainformDisplay()
         Dim objCDSLVoucherSeries As New FrmCDSLVoucherSeriesMast(New DpDetail(Depository.CDSL))
@@ -81,110 +29,6 @@ Partial Public Class frmMenu
         objCDSLVoucherSeries.MdiParent = Me
         objCDSLVoucherSeries.Show()
         mnuNSDLVoucherSeries.Enabled = False
-    End Sub
-
-    Private Sub mnuCDSLGroupMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLGroupMaster.ItemClick
-        MainformDisplay()
-        Dim objCDSLGroupMaster As New FrmCDSLGroupMaster(New DpDetail(Depository.CDSL))
-        objCDSLGroupMaster.MdiParent = Me
-        objCDSLGroupMaster.Show()
-        mnuCDSLGroupMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLGroupMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLGroupMaster.ItemClick
-        MainformDisplay()
-        ' Unlike the other NSDL items, the group master has its own NSDL form class.
-        Dim objCDSLGroupMaster As New FrmNSDLGroupMaster(New DpDetail(Depository.NSDL))
-        objCDSLGroupMaster.MdiParent = Me
-        objCDSLGroupMaster.Show()
-        mnuNSDLGroupMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuCDSLAutomateEmail_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLAutomateEmail.ItemClick
-        MainformDisplay()
-        Dim objCDSLAutoEmailFax As New FrmCDSLAutoEmailFax(New DpDetail(Depository.CDSL))
-        objCDSLAutoEmailFax.MdiParent = Me
-        objCDSLAutoEmailFax.Show()
-        mnuCDSLAutomateEmail.Enabled = False
-
-    End Sub
-
-    Private Sub mnuNSDLAutomateEmail_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLAutomateEmail.ItemClick
-        MainformDisplay()
-        ' Only this handler passes a second, text argument to DpDetail. The CDSL automate email
-        ' item passes the depository alone.
-        Dim objCDSLAutoEmailFax As New FrmCDSLAutoEmailFax(New DpDetail(Depository.NSDL, "NSDL Automate Email"))
-        objCDSLAutoEmailFax.MdiParent = Me
-        objCDSLAutoEmailFax.Show()
-        mnuNSDLAutomateEmail.Enabled = False
-    End Sub
-
-    Private Sub mnuLDHolidayMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDHolidayMaster.ItemClick
-        MainformDisplay()
-        frmHolidayMaster.MdiParent = Me
-        ' The LD, CDSL and NSDL holiday items all drive this one default instance of
-        ' frmHolidayMaster and differ only in nHolidayindex: 1 here, 2 for CDSL, 3 for NSDL. A
-        ' later click on another holiday item overwrites the index on the same form object. Each
-        ' item is disabled separately, so the other two stay clickable.
-        frmHolidayMaster.nHolidayindex = 1
-        frmHolidayMaster.Show()
-        mnuLDHolidayMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuCDSLHolidayMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLHolidayMaster.ItemClick
-        MainformDisplay()
-        frmHolidayMaster.MdiParent = Me
-        ' This is the same shared instance as the LD and NSDL holiday items. Only the index
-        ' differs.
-        frmHolidayMaster.nHolidayindex = 2
-        frmHolidayMaster.Show()
-        mnuCDSLHolidayMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLHolidayMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLHolidayMaster.ItemClick
-        MainformDisplay()
-        frmHolidayMaster.MdiParent = Me
-        ' This is the same shared instance as the LD and CDSL holiday items. Only the index
-        ' differs.
-        frmHolidayMaster.nHolidayindex = 3
-        frmHolidayMaster.Show()
-        mnuNSDLHolidayMaster.Enabled = False
-    End Sub
-
-    Private Sub MnuCDSLRejectioMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MnuCDSLRejectioMaster.ItemClick
-        MainformDisplay()
-        Dim objfrmCDSLRejectionMaster As New frmCDSLRejectionMaster(New DpDetail(Depository.CDSL))
-        objfrmCDSLRejectionMaster.MdiParent = Me
-        objfrmCDSLRejectionMaster.Show()
-        MnuCDSLRejectioMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuCDSLPromotersMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLPromotersMast.ItemClick
-        MainformDisplay()
-        Dim objCDSLPromotersDefMasters As New frmCDSLPromotersDefMasters(New DpDetail(Depository.CDSL))
-        objCDSLPromotersDefMasters.MdiParent = Me
-        objCDSLPromotersDefMasters.Show()
-        mnuCDSLPromotersMast.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLPromotersMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPromotersMaster.ItemClick
-        MainformDisplay()
-        ' The NSDL promoters screen reuses the CDSL form class, with the depository carried in
-        ' DpDetail.
-        Dim objCDSLPromotersDefMasters As New frmCDSLPromotersDefMasters(New DpDetail(Depository.NSDL))
-        objCDSLPromotersDefMasters.MdiParent = Me
-        objCDSLPromotersDefMasters.Show()
-        mnuNSDLPromotersMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuNSDLRejectionMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLRejectionMast.ItemClick
-        MainformDisplay()
-        ' The NSDL rejection screen reuses the CDSL form class, with the depository carried in
-        ' DpDetail.
-        Dim objfrmCDSLRejectionMaster As New frmCDSLRejectionMaster(New DpDetail(Depository.NSDL))
-        objfrmCDSLRejectionMaster.MdiParent = Me
-        objfrmCDSLRejectionMaster.Show()
-        mnuNSDLRejectionMast.Enabled = False
     End Sub
 
     Private Sub mnuCDSLImpPin_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLImpPin.ItemClick
@@ -269,27 +113,6 @@ Partial Public Class frmMenu
         mnuSegmentCloseletter.Enabled = False
         mnunsdlcloseletter.Enabled = False
         frmComRptLet.Show()
-    End Sub
-
-    Private Sub mnuldNbfcPoaslipmast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldNbfcPoaslipmast.ItemClick
-        MainformDisplay()
-        frmldNbfcPoaslipbook.MdiParent = Me
-        frmldNbfcPoaslipbook.Show()
-        mnuldNbfcPoaslipmast.Enabled = False
-    End Sub
-
-    Private Sub mnuLdPoaCategoryMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLdPoaCategoryMaster.ItemClick
-        MainformDisplay()
-        FrmLdPOACategory.MdiParent = Me
-        FrmLdPOACategory.Show()
-        mnuLdPoaCategoryMaster.Enabled = False
-    End Sub
-
-    Private Sub mnuLDPledgeeMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDPledgeeMast.ItemClick
-        MainformDisplay()
-        frmLDPledgeeMaster.MdiParent = Me
-        frmLDPledgeeMaster.Show()
-        mnuLDPledgeeMast.Enabled = False
     End Sub
 
 End Class
