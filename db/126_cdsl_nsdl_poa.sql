@@ -153,8 +153,9 @@ CREATE TABLE zensatro.tblnsdlpoa (
   cdpid varchar(10), cpoaid varchar(20), cpoastatus varchar(1), cpoaname varchar(100), cpoashortname varchar(30),
   dactivationdate date, dclosuredate date, ntotalnoofsign numeric, nminnoofsign numeric, cstatuschangereason varchar(100),
   cpoaidtype varchar(1), PRIMARY KEY (cdpid, cpoaid));
--- The screen opens on the first POA id, which its save shows again.
-INSERT INTO zensatro.tblnsdlpoa VALUES ('IN300100', 'POA0001', 'A', 'Default Clearing POA', 'DEFAULT', DATE '2025-04-01', NULL, 1, 1, NULL, 'C');
+-- The screen opens on the first POA id, which its save shows again; its display reads the closure date's first ten
+-- characters, so a POA id it shows has one.
+INSERT INTO zensatro.tblnsdlpoa VALUES ('IN300100', 'POA0001', 'A', 'Default Clearing POA', 'DEFAULT', DATE '2025-04-01', DATE '2999-12-31', 1, 1, NULL, 'C');
 CREATE PROCEDURE zensatro.sp_nsdlpoaidmaster(OUT oresult varchar, IN icuact varchar, IN icdpid varchar, IN icpoaid varchar,
   IN icpoastatus varchar, IN icpoaname varchar, IN icpoashortname varchar, IN idactivationdate varchar, IN idclosuredate varchar,
   IN intotalnoofsign numeric, IN inminnoofsign numeric, IN icstatuschangereason varchar, IN icpoatype varchar)

@@ -236,6 +236,7 @@ Partial Public Class CdslNsdlMastersTests
             PoaMember(screen, "ctxtDescription").Text = "Sharma Finance POA"
             PoaMember(screen, "ctxtShortname").Text = "SHARMA"
             PoaMember(screen, "dactivedate").EditValue = New Date(2026, 4, 1)
+            PoaMember(screen, "dDeactivationdate").EditValue = New Date(2031, 3, 31)
             PoaMember(screen, "nctxtTotalSign").Text = "2"
             PoaMember(screen, "nctxtMinSign").Text = "1"
             Assert.Contains("ZENSATRO - NSDL POA master: Record Saved Successfully", PoaClick(screen, "Save", "Yes"))
@@ -298,5 +299,38 @@ Partial Public Class CdslNsdlMastersTests
             PoaLeave(menu, "mnuldNbfcPoaslipmast")
             PoaRows("delete from ldbo.tblnbfcpoaslipbook where cclientcode = '2601'")
         End Try
+    End Sub
+
+    ''' <summary>On a Branch login the NSDL POA master adds, finds and deletes a POA id through the service's host.</summary>
+    <Fact>
+    Public Sub NsdlPoaMasterSavesFindsAndDeletesThroughTheServiceOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim menu As WindowsApplication1.frmMenu = Nothing
+            Try
+                menu = OtherMastersTests.LoggedInMenu(branch:=True)
+                Dim shown As List(Of String) = Nothing
+                Dim screen = PoaOpened(menu, "nsdlpoa", "frmNSDLPOAmaster", shown)
+                Assert.True(screen IsNot Nothing AndAlso shown.Count = 0, String.Join(" | ", shown))
+                Assert.Equal("POA0001", PoaMember(screen, "ctxtPOAID").Text)
+                PoaClick(screen, "Add")
+                PoaMember(screen, "leDPID").EditValue = "IN300100"
+                PoaMember(screen, "ctxtPOAID").Text = "POA2602"
+                PoaMember(screen, "cmbStatus").Text = "ACTIVE"
+                PoaMember(screen, "cmbPOAIDtype").Text = "INDIVIDUAL"
+                PoaMember(screen, "ctxtDescription").Text = "Branch POA"
+                PoaMember(screen, "dactivedate").EditValue = New Date(2026, 4, 1)
+                PoaMember(screen, "dDeactivationdate").EditValue = New Date(2031, 3, 31)
+                Assert.Contains("ZENSATRO - NSDL POA master: Record Saved Successfully", PoaClick(screen, "Save", "Yes"))
+                Assert.Equal("Branch POA", CStr(PoaRows("select cpoaname from tblnsdlpoa where cpoaid = 'POA2602'").Rows(0)(0)))
+                Assert.Contains(PoaClick(screen, "Browse", "POA2602"), Function(m) m.EndsWith(": POA2602"))
+                Assert.Equal("Branch POA", PoaMember(screen, "ctxtDescription").Text, ignoreCase:=True)
+                Assert.Contains("ZENSATRO - NSDL POA master: Record Deleted Successfully", PoaClick(screen, "Delete", "Yes"))
+                Assert.Equal(0, PoaRows("select 1 from tblnsdlpoa where cpoaid = 'POA2602'").Rows.Count)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If menu IsNot Nothing Then PoaLeave(menu, "nsdlpoa")
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
     End Sub
 End Class
