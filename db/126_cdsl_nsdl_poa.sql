@@ -200,7 +200,48 @@ INSERT INTO dpcdsl.tblclfees (nfirmnumber, cfeesmaincode, cfeesdescription, cope
   VALUES (1, 'STD', 'Standard', 'CCMADMIN', 0, 'Y', 'N', 0, DATE '1980-01-01', DATE '2999-12-31'),
          (1, 'STD', 'Standard', 'CCMADMIN', 0, 'Y', 'N', 1, DATE '1980-01-01', DATE '2999-12-31'),
          (1, 'STD', 'Standard', 'CCMADMIN', 0, 'Y', 'N', 2, DATE '1980-01-01', DATE '2999-12-31');
-CREATE VIEW dpcdsl.dba_directories AS SELECT 'CDSLOUTPUT'::varchar AS directory_name, 'SYS'::varchar AS owner, '/tmp/ccm/utl_file'::varchar AS directory_path;
+-- The CDSL output directory: the client writes its fee file into <cdslOutput>/cdsloutput (the cdslOutput environment
+-- variable the login reads), here /tmp/ccm/utl_file/cdsloutput.
+CREATE VIEW dpcdsl.dba_directories AS
+  SELECT 'CDSLOUTPUT'::varchar AS directory_name, 'SYS'::varchar AS owner, '/tmp/ccm/utl_file/cdsloutput'::varchar AS directory_path;
+-- A date of the fee file: day first, as the screen writes it, else month first (a culture that writes it so).
+CREATE FUNCTION zensatro.cdsl_fee_date(t varchar) RETURNS date LANGUAGE plpgsql IMMUTABLE AS $$
+BEGIN
+  IF nullif(trim(t), '') IS NULL THEN RETURN NULL; END IF;
+  BEGIN
+    RETURN to_date(split_part(trim(t), ' ', 1), 'DD/MM/YYYY');
+  EXCEPTION WHEN others THEN
+    RETURN to_date(split_part(trim(t), ' ', 1), 'MM/DD/YYYY');
+  END;
+END $$;
+-- Add ("I") a client fee structure for the DP's firm from the fee file (fee code, description, fixed, minimum and
+-- maximum amounts, percentage, per certificate, free instructions, CDSL charges in the rate, from and to date), change
+-- it ("U": its header and its rows again from the file) or delete it ("D"). The screen shows a saved one from the
+-- result's fifth character, a deleted one from its third, a failure from its eighth.
+CREATE PROCEDURE zensatro.sp_cdslclientfees(OUT oresult varchar, IN infirmnumber numeric, IN iuact varchar, IN icfiledirectory varchar,
+  IN icimportfilename varchar, IN icfeesmaincode varchar, IN icfeesdescription varchar, IN insetasdefault numeric,
+  IN inholdingcheck numeric, IN icoperator varchar, IN inamccode numeric)
+LANGUAGE plpgsql AS $$
+DECLARE
+  folder varchar := (SELECT directory_path FROM dpcdsl.dba_directories WHERE directory_name = icfiledirectory);
+BEGIN
+  IF nullif(trim(icfeesmaincode), '') IS NULL THEN oresult := '98~~~~~Fees main code cannot be blank.'; RETURN; END IF;
+  IF iuact = 'I' AND EXISTS (SELECT 1 FROM dpcdsl.tblclfees WHERE cfeesmaincode = icfeesmaincode AND nfirmnumber = infirmnumber) THEN
+    oresult := '98~~~~~Fees code ' || icfeesmaincode || ' already exists.'; RETURN;
+  END IF;
+  DELETE FROM dpcdsl.tblclfees WHERE cfeesmaincode = icfeesmaincode AND nfirmnumber = infirmnumber;
+  IF iuact = 'D' THEN oresult := '99Fees Deleted Successfully'; RETURN; END IF;
+  IF insetasdefault = 1 THEN UPDATE dpcdsl.tblclfees SET csetasdefault = 'N' WHERE nfirmnumber = infirmnumber; END IF;
+  INSERT INTO dpcdsl.tblclfees (nfirmnumber, cfeesmaincode, cfeesdescription, coperator, namccode, csetasdefault, choldingcheck, nfeescode,
+      nfixedamount, nminimum, nmaximum, npercentage, npercertificate, nfreeinstructions, cincludecdslchgsinrate, dfromdate, dtodate)
+    SELECT infirmnumber, icfeesmaincode, icfeesdescription, icoperator, inamccode, CASE WHEN insetasdefault = 1 THEN 'Y' ELSE 'N' END,
+           CASE WHEN inholdingcheck = 1 THEN 'Y' ELSE 'N' END, l[1]::numeric, nullif(trim(l[3]), '')::numeric, nullif(trim(l[4]), '')::numeric,
+           nullif(trim(l[5]), '')::numeric, nullif(trim(l[6]), '')::numeric, nullif(trim(l[7]), '')::numeric, nullif(trim(l[8]), '')::numeric,
+           coalesce(nullif(trim(l[9]), ''), 'N'), zensatro.cdsl_fee_date(l[10]), zensatro.cdsl_fee_date(l[11])
+      FROM zensatro.read_import_file(folder, icimportfilename) AS l
+     WHERE nullif(trim(l[1]), '') IS NOT NULL;
+  oresult := '99~~' || CASE WHEN iuact = 'U' THEN 'Fees Updated Successfully' ELSE 'Fees Saved Successfully' END;
+END $$;
 
 -- CDSL POA master (frmMasterPOA): the master POAs of a DP with their look-ups.
 CREATE TABLE IF NOT EXISTS dpcdsl.tblcustomerstatuslookup (ncustomerstatuscode numeric, ccustomerstatus varchar(50));

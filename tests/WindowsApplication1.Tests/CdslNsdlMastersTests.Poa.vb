@@ -333,4 +333,52 @@ Partial Public Class CdslNsdlMastersTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>The CDSL charges through their toolbar: add a fee structure for the DP with its fee codes' amounts and save
+    ''' (its rows go to the procedure as a file in the CDSL output folder, which the login takes from the cdslOutput
+    ''' variable), find it with Browse, change its description, delete it.</summary>
+    <Fact>
+    Public Sub CdslChargesAddFindChangeAndDeleteAFeeStructure()
+        Dim folder = Environment.GetEnvironmentVariable("cdslOutput")
+        Environment.SetEnvironmentVariable("cdslOutput", "/tmp/ccm/utl_file")
+        IO.Directory.CreateDirectory("/tmp/ccm/utl_file/cdsloutput")
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "mnuCDSLCharges", "frmCDSLCharges", shown)
+            Assert.Equal("STD", PoaMember(screen, "ctxtMainCode").Text)
+
+            PoaClick(screen, "Add")
+            Assert.Equal("12012300", PoaMember(screen, "leDP").Text)
+            PoaMember(screen, "ctxtMainCode").Text = "GOLD"
+            PoaMember(screen, "ctxtDesc").Text = "Gold plan"
+            Dim amc As DevExpress.XtraEditors.LookUpEdit = PoaMember(screen, "leAMC")
+            amc.EditValue = "Quarterly"
+            PoaReplying("OK", Sub() screen.GetType().GetMethod("leAMC_Validating", PoaAny).Invoke(screen, {amc, New System.ComponentModel.CancelEventArgs()}))
+            Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = PoaMember(screen, "grvwCharges")
+            Assert.Equal(2, grid.RowCount)
+            grid.SetRowCellValue(0, "FixedAmt", "300")
+            grid.SetRowCellValue(1, "FixedAmt", "15")
+            grid.SetRowCellValue(1, "MinAmt", "10")
+            Assert.Contains("ZENSATRO - CDSL Charges Master: Fees Saved Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal({"1|Gold plan|6|300", "2|Gold plan|6|15"},
+                         PoaRows("select nfeescode, cfeesdescription, namccode, nfixedamount from dpcdsl.tblclfees where cfeesmaincode = 'GOLD' order by nfeescode").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+
+            PoaMember(screen, "ctxtDesc").Text = ""
+            Assert.Contains(PoaClick(screen, "Browse", "GOLD"), Function(m) m.EndsWith(": GOLD"))
+            Assert.Equal("Gold plan", PoaMember(screen, "ctxtDesc").Text)
+
+            PoaClick(screen, "Edit")
+            PoaMember(screen, "ctxtDesc").Text = "Gold plan 2026"
+            Assert.Contains("ZENSATRO - CDSL Charges Master: Fees Updated Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal({"1|Gold plan 2026|300", "2|Gold plan 2026|15"},
+                         PoaRows("select nfeescode, cfeesdescription, nfixedamount from dpcdsl.tblclfees where cfeesmaincode = 'GOLD' order by nfeescode").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+
+            Assert.Contains("ZENSATRO - CDSL Charges Master: Fees Deleted Successfully", PoaClick(screen, "Delete", "Yes"))
+            Assert.Equal(0, PoaRows("select 1 from dpcdsl.tblclfees where cfeesmaincode = 'GOLD'").Rows.Count)
+        Finally
+            PoaLeave(menu, "mnuCDSLCharges")
+            Environment.SetEnvironmentVariable("cdslOutput", folder)
+        End Try
+    End Sub
 End Class
