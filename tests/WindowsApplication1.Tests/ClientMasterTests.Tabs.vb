@@ -254,4 +254,324 @@ Partial Public Class ClientMasterTests
             Close(screen, menu)
         End Try
     End Sub
+
+    ''' <summary>Shows a tab of the client master as the user does (its controls' look-ups fill as they come up).</summary>
+    Private Shared Sub ShowTab(screen As Form, page As String)
+        LoginTests.Answering(Sub()
+                                 Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "TabControl").SelectedTabPage = Member(Of DevExpress.XtraTab.XtraTabPage)(screen, page)
+                                 Application.DoEvents()
+                             End Sub)
+    End Sub
+
+    ''' <summary>Leaves a box as the user does (its Validating, then its Validated), giving the messages shown.</summary>
+    Private Shared Function Leave(box As Control) As List(Of String)
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Return OtherMastersTests.Doing(Sub()
+                                           Dim e As New System.ComponentModel.CancelEventArgs()
+                                           GetType(Control).GetMethod("OnValidating", flags).Invoke(box, {e})
+                                           If Not e.Cancel Then GetType(Control).GetMethod("OnValidated", flags).Invoke(box, {EventArgs.Empty})
+                                       End Sub)
+    End Function
+
+    ''' <summary>The KRA tab's first holder's look-ups (UsrKRADetails.3) list their lists as the tab comes up: the
+    ''' occupation and nationality show the name and keep the code, the PAN copy and exemption lists their values. The
+    ''' occupation chosen is copied, as the user leaves it (UsrKRADetails.16), to the L&amp;D, CDSL and NSDL tabs that
+    ''' the account type names, each in its own terms; only agriculture frees the other-occupation box.</summary>
+    <Fact>
+    Public Sub KraTabLooksUpItsListsAndCopiesTheOccupation()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            ShowTab(screen, "tbpgkradetails")
+            Dim occupation = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkraoccupation")
+            Assert.Equal(8, CType(occupation.Properties.DataSource, DataView).Count)
+            Assert.Equal(("occname", "locccode"), (occupation.Properties.DisplayMember, occupation.Properties.ValueMember))
+            Dim nationality = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkranationality")
+            nationality.EditValue = "01"
+            Assert.Equal("INDIAN", nationality.Text)
+            Assert.Equal({"Yes", "No"}, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapancopyattached").Properties.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("lic_type"))))
+            Assert.Equal(3, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapanexempted").Properties.DataSource, DataView).Count)
+            Assert.Equal(2, CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapancategory").Properties.DataSource, DataView).Count)
+
+            ' An account of all three kinds (L&D, CDSL and NSDL: 7) takes a businessman everywhere.
+            Dim other = Field(screen, "loUsrKRADetails", "ctxtfhkraoccupationother")
+            Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType").EditValue = 7
+            occupation.EditValue = "01"
+            Assert.Equal("BUSINESSMAN", occupation.Text)
+            Assert.Empty(Leave(occupation))
+            Dim ldOccupation = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrLDDetails", "leldoccupation")
+            Assert.Equal(("BUSINESS", False), (CStr(ldOccupation.EditValue), ldOccupation.Enabled))
+            Assert.Equal(3, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrCDSLDetails", "lecdsloccupation").EditValue))
+            Assert.Equal(5, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", "lensdloccupation").EditValue))
+            Assert.False(other.Enabled)
+            ' A CDSL account (2) takes agriculture on its CDSL tab only, and the other-occupation box is freed.
+            Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType").EditValue = 2
+            occupation.EditValue = "04"
+            Assert.Empty(Leave(occupation))
+            Assert.Equal(7, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrCDSLDetails", "lecdsloccupation").EditValue))
+            Assert.Equal("BUSINESS", CStr(ldOccupation.EditValue))
+            Assert.Equal(5, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", "lensdloccupation").EditValue))
+            Assert.True(other.Enabled)
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>The CDSL tab's pin code boxes (UsrCDSLDetails.10) look the pin up in the address tree as the user leaves
+    ''' them: a city that the pin does not have is corrected, with the pin's state; a pin unknown there, or one whose
+    ''' city is right, leaves the address as it is.</summary>
+    <Fact>
+    Public Sub CdslPinCodeGivesTheAddressItsCityAndState()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            Dim pin = Field(screen, "loUsrCDSLDetails", "ctxtcdslshpincode")
+            Dim city = Field(screen, "loUsrCDSLDetails", "ctxtcdslshcity")
+            Dim state = Field(screen, "loUsrCDSLDetails", "ctxtcdslshstate")
+            city.Text = "POONA"
+            pin.Text = "411001"
+            Assert.Empty(Leave(pin))
+            Assert.Equal(("PUNE", "MH"), (city.Text, state.Text))
+            ' The right city for its pin stays; an unknown pin changes nothing.
+            state.Text = ""
+            Assert.Empty(Leave(pin))
+            Assert.Equal(("PUNE", ""), (city.Text, state.Text))
+            pin.Text = "999999"
+            Assert.Empty(Leave(pin))
+            Assert.Equal(("PUNE", ""), (city.Text, state.Text))
+            ' The permanent address's pin gives its own boxes.
+            Dim permanentCity = Field(screen, "loUsrCDSLDetails", "ctxtcdslpermanentcity")
+            Dim permanentPin = Field(screen, "loUsrCDSLDetails", "ctxtcdslpermanentpin")
+            permanentCity.Text = "BENGALURU"
+            permanentPin.Text = "560001"
+            Assert.Empty(Leave(permanentPin))
+            Assert.Equal(("BANGALORE", "KA"), (permanentCity.Text, Field(screen, "loUsrCDSLDetails", "ctxtcdslpermanentstate").Text))
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>A stand-in for the PAN service on this machine: answers each request with the text given for its body.</summary>
+    Private NotInheritable Class PanService
+        Implements IDisposable
+        Private ReadOnly moListener As New Net.HttpListener()
+        ''' <summary>Each request's body, as the PAN check posts it.</summary>
+        Public ReadOnly Requests As New Concurrent.ConcurrentQueue(Of String)
+
+        Public Sub New(prefix As String, answer As Func(Of String, String))
+            moListener.Prefixes.Add(prefix)
+            moListener.Start()
+            Dim serve As New Threading.Thread(Sub()
+                                                  Try
+                                                      Do
+                                                          Dim context = moListener.GetContext()
+                                                          Dim body As String
+                                                          Using reader As New IO.StreamReader(context.Request.InputStream)
+                                                              body = reader.ReadToEnd()
+                                                          End Using
+                                                          Requests.Enqueue(body)
+                                                          Dim bytes = Text.Encoding.ASCII.GetBytes(answer(body))
+                                                          context.Response.ContentLength64 = bytes.Length
+                                                          context.Response.OutputStream.Write(bytes, 0, bytes.Length)
+                                                          context.Response.Close()
+                                                      Loop
+                                                  Catch ex As Exception When TypeOf ex Is Net.HttpListenerException OrElse TypeOf ex Is ObjectDisposedException OrElse TypeOf ex Is InvalidOperationException
+                                                  End Try
+                                              End Sub) With {.IsBackground = True}
+            serve.Start()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            moListener.Close()
+        End Sub
+    End Class
+
+    ''' <summary>The PAN check (generalmodule.pancheckwithAPI) of the open client master under the HO login, with the PAN
+    ''' service's settings given (its address, user and the password of its client certificate, panverify.pfx beside the
+    ''' program; no setting of this program gives them): it posts the user and PAN signed with the certificate, keeps the
+    ''' verified PAN's details (tblpanverifydet), says so and lists them. A PAN the service does not know shows the
+    ''' service's reason (tblpanreturncode). Then its copy of the name as per PAN into the KRA tab stops: it names
+    ''' goFrmClientMaster_New, which no file sets to the open client master.</summary>
+    <Fact>
+    Public Sub PanCheckKeepsTheVerifiedPanAndShowsItsDetails()
+        Dim general = Program.GetType("WindowsApplication1.generalmodule")
+        Dim settings = {"gcpanverifyapiurl", "gcpanverifyuserid", "gcpanverifypswd"}
+        Dim given = settings.Select(Function(s) general.GetField(s).GetValue(Nothing)).ToArray()
+        Dim pfx = IO.Path.Combine(Application.StartupPath, "panverify.pfx")
+        Dim key = IO.Path.GetTempFileName(), cert = IO.Path.GetTempFileName()
+        For Each args In {"req -x509 -newkey rsa:2048 -nodes -days 2 -subj /CN=panverify -keyout """ & key & """ -out """ & cert & """",
+                          "pkcs12 -export -passout pass:pfxpass -certpbe PBE-SHA1-3DES -keypbe PBE-SHA1-3DES -macalg sha1 -inkey """ & key & """ -in """ & cert & """ -out """ & pfx & """"}
+            Using openssl = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("openssl", args) With {.UseShellExecute = False, .RedirectStandardError = True})
+                openssl.StandardError.ReadToEnd()
+                openssl.WaitForExit()
+            End Using
+        Next
+        general.GetField("gcpanverifyapiurl").SetValue(Nothing, "http://127.0.0.1:8742/pan/verify")
+        general.GetField("gcpanverifyuserid").SetValue(Nothing, "V0001")
+        general.GetField("gcpanverifypswd").SetValue(Nothing, "pfxpass")
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Dim check = general.GetMethod("pancheckwithAPI")
+        Dim read = Function(sql As String) As DataTable
+                       Return CType(Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
+                           Invoke(Nothing, {sql, general.GetField("gcUserId").GetValue(Nothing), general.GetField("gcUserPass").GetValue(Nothing), CType(general.GetField("gcDataString").GetValue(Nothing), String())(0), ""}), DataTable)
+                   End Function
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Dim answer As String = Nothing
+            ' The PAN stand-in's port is the service tests' (8742): the check leaves its responses open, and a host takes
+            ' two open connections, so no other call of this process waits behind them.
+            Using service As New PanService("http://127.0.0.1:8742/pan/", Function(request) If(request.Contains("AQZPR2222K"), "1^AQZPR2222K^E^RAO^ASHA^K^Shri^01/01/2020^ASHA K RAO^^", "3^AQZPR3333K^^^^^^^^^"))
+                ' From the screen: it says the check is done and lists the details, having kept them.
+                shown = OtherMastersTests.Doing(Sub() answer = CStr(check.Invoke(Nothing, New Object() {"AQZPR2222K", screen, False})))
+                Assert.Equal({"PAN verification Completed , Please find details ", "PAN Verify Details"}, shown.Take(2))
+                Dim request As String = Nothing
+                Assert.True(service.Requests.TryDequeue(request))
+                Assert.StartsWith("data=V0001%5EAQZPR2222K&signature=", request)
+                Assert.EndsWith("&version=2", request)
+                Dim kept = read("select cfirstname, clastname, cnameoncard, cstatuscode from tblpanverifydet where cpannumber = 'AQZPR2222K'")
+                Assert.Equal({"ASHA", "RAO", "ASHA K RAO", "E"}, kept.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CStr(v)))
+                ' As a verification calls it, a PAN the service does not know shows the service's reason and answers no status.
+                shown = OtherMastersTests.Doing(Sub() answer = CStr(check.Invoke(Nothing, New Object() {"AQZPR3333K", screen, True})))
+                Assert.Equal({"PAN verification Failed ,NOT PRESENT IN INCOME TAX DEPARTMENT"}, shown)
+                Assert.Equal("", answer)
+            End Using
+        Finally
+            Close(screen, menu)
+            For i = 0 To settings.Length - 1
+                general.GetField(settings(i)).SetValue(Nothing, given(i))
+            Next
+            For Each f In {pfx, key, cert}
+                IO.File.Delete(f)
+            Next
+            Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
+                Invoke(Nothing, {"delete from tblpanverifydet where cpannumber like 'AQZPR%'"})
+        End Try
+    End Sub
+
+    ''' <summary>The NSDL tab's state boxes and service branch (UsrNSDLDetails.15) list the states of India and the
+    ''' depository's active service branches as the tab comes up, keeping the name; its GST number refuses a number short
+    ''' of 15 characters as the user leaves it, with its own message.</summary>
+    <Fact>
+    Public Sub NsdlTabLooksUpStatesAndBranchesAndChecksTheGstNumber()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            ShowTab(screen, "tabnsdldetails")
+            Dim names = Function(box As String) CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", box).Properties.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("description"))).OrderBy(Function(n) n).ToArray()
+            Assert.Equal({"KARNATAKA", "MAHARASHTRA"}, names("lensdlstate"))
+            Assert.Equal({"NASIK DP BRANCH", "PUNE DP BRANCH"}, names("lensdlservicebranch"))
+            Dim state = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", "lensdlstate")
+            state.EditValue = "KARNATAKA"
+            Assert.Equal("KARNATAKA", state.Text)
+            Dim gst = Field(screen, "loUsrNSDLDetails", "ctxtnsdlgstnumber")
+            gst.Text = "27AAACZ1234F1Z"
+            Assert.Equal({"Invalid GST number length!" & vbCrLf & "GST number is 15-digit alpha-numeric number"}, Leave(gst))
+            gst.Text = "27AAACZ1234F1Z5"
+            Assert.Empty(Leave(gst))
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>The JV tab (UsrJVdetails.vb, shown for journal transactions): ticking "clear" empties its JV details
+    ''' (amount, series, exchange, narration, scheme). Its scheme box takes the scheme's number from the L&amp;D schemes
+    ''' (ldscheme) as the user leaves it, but no piece gives the box its list, so a scheme typed there does not stay and
+    ''' nothing is looked up.</summary>
+    <Fact>
+    Public Sub JvTabClearsItsDetails()
+        Setting("gstrtranstype").SetValue(Nothing, "Journal")
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Dim scheme = Field(screen, "loUsrJVDetails", "geSchemeDescription")
+            Dim number = Field(screen, "loUsrJVDetails", "ntxtJrgjvAmt")
+            scheme.Text = "MONTHLY JV SCHEME"
+            Assert.Empty(Leave(scheme))
+            Assert.Equal(("", "", True), (scheme.Text, number.Text, number.Enabled))
+            number.Text = "2500"
+            Field(screen, "loUsrJVDetails", "cboVelnedexJVSeries").Text = "S1"
+            Field(screen, "loUsrJVDetails", "mnoVelnedexJvNarration").Text = "JOURNAL FOR T22"
+            LoginTests.Answering(Sub() Field(Of CheckBox)(screen, "loUsrJVDetails", "chkclearjvdetails").Checked = True)
+            Assert.Equal(("0", "", ""), (number.Text, Field(screen, "loUsrJVDetails", "cboVelnedexJVSeries").Text, Field(screen, "loUsrJVDetails", "mnoVelnedexJvNarration").Text))
+        Finally
+            Close(screen, menu)
+            Setting("gstrtranstype").SetValue(Nothing, "")
+        End Try
+    End Sub
+
+    ''' <summary>The Dalvezo tab (UsrDalveZoDet.vb, shown for the NS entity) lists its trading types, tariff plans and
+    ''' ODIN products as it comes up (a blank choice first), and frees the third party's fields while its
+    ''' authorisation is ticked.</summary>
+    <Fact>
+    Public Sub DalvezoTabLooksUpItsListsAndFreesTheThirdParty()
+        Dim legal = CType(Setting("gstrlegal").GetValue(Nothing), String())
+        legal(16) = "NS"
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            ShowTab(screen, "tbpagDalvezoSpecific")
+            Dim list = Function(box As String, column As String) CType(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrDalveZoDet", box).Properties.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) Convert.ToString(r(column))).ToArray()
+            Assert.Equal({"", "CASH", "MARGIN"}, list("leRgTradingType", "trtradetypedesc"))
+            Assert.Equal({"", "PREMIUM PLAN", "STANDARD PLAN"}, list("leRgTariffPlan", "tariff_name").OrderBy(Function(n) n))
+            Assert.Equal({"", "ODIN DIET", "ODIN INTEGRATED"}, list("leRgODINProduct", "scaddproddesc"))
+            Dim tariff = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrDalveZoDet", "leRgTariffPlan")
+            tariff.EditValue = "T2"
+            Assert.Equal("PREMIUM PLAN", tariff.Text)
+            Dim party = {"ctxtRgThirdPartyMobile", "ctxtRgThirdPartyName", "ctxtRgThirdPartyPhone", "ctxtThirdPartyRelation", "ctxtRgThirdPartyPan"}.Select(Function(n) Field(screen, "loUsrDalveZoDet", n)).ToArray()
+            Dim authorised = Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrDalveZoDet", "chkrgThirdPartyAuth")
+            LoginTests.Answering(Sub() authorised.Checked = True)
+            Assert.All(party, Sub(f) Assert.True(f.Enabled))
+            LoginTests.Answering(Sub() authorised.Checked = False)
+            Assert.All(party, Sub(f) Assert.False(f.Enabled))
+        Finally
+            Close(screen, menu)
+            legal(16) = ""
+        End Try
+    End Sub
+
+    ''' <summary>The NORBENO tab's other code boxes (UsrNORBENODet.2) name the profile, source bank branch, source branch,
+    ''' team leader agent and DST of the code the user gives as the user leaves them; an unknown code names no one.</summary>
+    <Fact>
+    Public Sub NorbenoTabNamesItsProfileBranchesAndTeamLeaders()
+        Dim legal = CType(Setting("gstrlegal").GetValue(Nothing), String())
+        legal(16) = "NORBENO"
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen As Form = Nothing
+        Dim validating = GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim leave = Function(code As String, value As String, name As String) As String
+                        Dim box = Field(Of DevExpress.XtraEditors.GridLookUpEdit)(screen, "loUsrNORBENODetails", code)
+                        box.EditValue = value
+                        Assert.Empty(LoginTests.Answering(Sub() validating.Invoke(box, {New System.ComponentModel.CancelEventArgs()})))
+                        Return Field(screen, "loUsrNORBENODetails", name).Text
+                    End Function
+        Try
+            screen = OpenFromMenu(menu, "MastInfo", shown)
+            Assert.Equal("", leave("geProfileCode", "NOSUCH", "ctxtProfileName"))
+            Assert.Equal("HIGH NET WORTH", leave("geProfileCode", "P22", "ctxtProfileName"))
+            Assert.Equal("IDBI PUNE CAMP", leave("geSourceBankBranch", "BB22", "ctxtSourceBankBranchName"))
+            Assert.Equal("NORBENO SOURCE BRANCH", leave("geSourceBranch", "SB22", "ctxtSourceBranchName"))
+            Assert.Equal("TEAM LEAD ONE", leave("geTeamLeaderAgentCode", "TL22", "ctxtTeamLeaderAgentName"))
+            Assert.Equal("DST LEAD TWO", leave("geTeamLeaderDSTCode", "DS22", "ctxtTeamLeaderDSTName"))
+        Finally
+            Close(screen, menu)
+            legal(16) = ""
+        End Try
+    End Sub
 End Class

@@ -1,0 +1,346 @@
+-- The CDSL and NSDL masters (group B-CDSL-NSDL-masters): the depository back offices' master tables that the
+-- screens read over @cmcdsllink (schema dpcdsl) and @cmnsdllink (schema dpnsdl), one copy in each schema, and
+-- the procedures their Save and Delete call (the iuact/icuact argument: I add, U change, D delete).
+DO $$
+DECLARE
+  s text;
+BEGIN
+  FOREACH s IN ARRAY ARRAY['dpcdsl', 'dpnsdl'] LOOP
+    EXECUTE format('CREATE TABLE %I.tblzomast (nfirmnumber numeric, czocode varchar(10), czoname varchar(60),
+      caddress1 varchar(60), caddress2 varchar(60), caddress3 varchar(60), ccity varchar(25), cstate varchar(25), cpin varchar(10))', s);
+    EXECUTE format('CREATE TABLE %I.tblromast (nfirmnumber numeric, czocode varchar(10), crocode varchar(10), croname varchar(60),
+      caddress1 varchar(60), caddress2 varchar(60), caddress3 varchar(60), ccity varchar(25), cstate varchar(25), cpin varchar(10))', s);
+    EXECUTE format('CREATE TABLE %I.tblbrmast (nfirmnumber numeric, crocode varchar(10), cbranchcode varchar(10), cbranchname varchar(60),
+      cbranchaddress1 varchar(60), cbranchaddress2 varchar(60), cbranchaddress3 varchar(60), cbranchcity varchar(40), cbranchstate varchar(40),
+      cbranchcountry varchar(40), cbranchzip varchar(10), cbranchphone1 varchar(20), cbranchfax varchar(20), cbranchemail varchar(60))', s);
+    EXECUTE format('CREATE TABLE %I.tblfamily (nfirmnumber numeric, cbranchcode varchar(10), cfamilycode varchar(10), cfamilyname varchar(60),
+      caddress1 varchar(60), caddress2 varchar(60), caddress3 varchar(60), ccity varchar(25), cstate varchar(25), ccountry varchar(25), cpin varchar(10))', s);
+    EXECUTE format('CREATE TABLE %I.tblremimast (nfirmnumber numeric, cbranchcode varchar(10), cremissiercode varchar(10), cremissiername varchar(60),
+      cremissieraddress1 varchar(60), cremissieraddress2 varchar(60), cremissieraddress3 varchar(60))', s);
+    EXECUTE format('CREATE TABLE %I.tblgroup (nfirmnumber numeric, cgroupcode varchar(10), cgroupname varchar(60), cremarks varchar(200))', s);
+    EXECUTE format('CREATE TABLE %I.tblaccountgroup (caccountgroupcode varchar(10), caccountgrouptype varchar(40))', s);
+    EXECUTE format('CREATE TABLE %I.tblgeneralacct (nfirmnumber numeric, caccountcode varchar(10), caccountname varchar(60),
+      cgroupcode varchar(10), cbranchcode varchar(10), cdpaccount varchar(20))', s);
+    EXECUTE format('CREATE TABLE %I.tbldebarredentity (nfirmnumber numeric, ncode numeric, caccountname varchar(100), cpannumber varchar(10),
+      caddress1 varchar(60), caddress2 varchar(60), caddress3 varchar(60), ccity varchar(25), npincode numeric, ctelephone1 varchar(20),
+      ctelephone2 varchar(20), dstartdate date, denddate date)', s);
+    EXECUTE format('CREATE TABLE %I.tblisin (cisincode varchar(12), cisinshortname varchar(60))', s);
+    EXECUTE format('CREATE TABLE %I.tblclientmaster (nfirmnumber numeric, cclientboid varchar(16), cclientname varchar(100))', s);
+    EXECUTE format('CREATE VIEW %I.tblclmast AS SELECT * FROM %I.tblclientmaster', s, s);
+    EXECUTE format('CREATE TABLE %I.tblpromoters (nfirmnumber numeric, cclientboid varchar(16), cisincode varchar(12))', s);
+    EXECUTE format('CREATE TABLE %I.tblnsdldpmaster (cdpid varchar(10), cdpname varchar(100), cdpaddress1 varchar(60), cdpaddress2 varchar(60),
+      cdpaddress3 varchar(60), cdpaddress4 varchar(60), cdpzipcode varchar(10), cdpphone varchar(20), cdpfax varchar(20))', s);
+    EXECUTE format('CREATE TABLE %I.tblcourier (cfirmnumber varchar(10), ccouriercode varchar(10), ccouriername varchar(60))', s);
+    EXECUTE format('CREATE TABLE %I.tblcourierdtl (ccouriercode varchar(10), ccourieraddress1 varchar(60), ccourieraddress2 varchar(60),
+      ccourieraddress3 varchar(60), ccouriercity varchar(25), ccourierstate varchar(25), ccouriercountry varchar(25), ccourierzip varchar(10),
+      ccourierphone1 varchar(20), ccourierphone2 varchar(20), ccourierfax varchar(20), ccourieremail varchar(60),
+      ccouriercontactpersonname varchar(60), ccouriercontactpersondesg varchar(40))', s);
+  END LOOP;
+END $$;
+-- CDSL keeps its rejection codes in tblrejectionmast, NSDL in tblrejreason.
+CREATE TABLE dpcdsl.tblrejectionmast (nrejectioncode numeric, crejectiondesc varchar(200));
+CREATE TABLE dpnsdl.tblrejreason (crejectioncode varchar(10), crejectionreason varchar(200));
+
+-- The SMS message screens' output types (the SMS type table of db/121 with their columns): the seeded messages
+-- are output types of their own numbers.
+ALTER TABLE zensatro.tblsmstype ADD COLUMN nsmsoutputtype varchar(10), ADD COLUMN csmsoutputdesc varchar(100);
+UPDATE zensatro.tblsmstype SET nsmsoutputtype = nsmstype::text, csmsoutputdesc = csmsdesc;
+
+-- The depositories' company table is this database's (tblcompany) without its region column: the back offices'
+-- company rows have none, and their region lists join tblcompany by firm and order by the region's code.
+DO $$
+DECLARE
+  s text;
+  cols text;
+BEGIN
+  SELECT string_agg(quote_ident(column_name), ', ' ORDER BY ordinal_position) INTO cols
+    FROM information_schema.columns WHERE table_schema = 'zensatro' AND table_name = 'tblcompany' AND column_name <> 'crocode';
+  FOREACH s IN ARRAY ARRAY['dpcdsl', 'dpnsdl'] LOOP
+    EXECUTE format('CREATE VIEW %I.tblcompany AS SELECT %s FROM zensatro.tblcompany', s, cols);
+  END LOOP;
+END $$;
+
+-- Zonal master (FrmCDSLZonalmaster): add ("I": the zone in each firm of the "~"-joined list), change ("U") or delete
+-- ("D") a zone of the depository's tblzomast. A refusal is Oracle's user error, which the screen shows.
+CREATE FUNCTION zensatro.save_dp_zone(s text, icfirmnumber varchar, iczocode varchar, iczoname varchar, icaddress1 varchar,
+  icaddress2 varchar, icaddress3 varchar, icstate varchar, iccity varchar, icpin varchar, iuact varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF iuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblzomast WHERE czocode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING iczocode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Zonal Code ' || iczocode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblzomast (nfirmnumber, czocode, czoname, caddress1, caddress2, caddress3, ccity, cstate, cpin)
+      SELECT f, $1, $2, $3, $4, $5, $6, $7, $8 FROM unnest($9) f', s)
+      USING iczocode, iczoname, icaddress1, icaddress2, icaddress3, iccity, icstate, icpin, firms;
+    RETURN '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblzomast SET czoname = $2, caddress1 = $3, caddress2 = $4, caddress3 = $5, ccity = $6, cstate = $7, cpin = $8
+      WHERE czocode = $1', s) USING iczocode, iczoname, icaddress1, icaddress2, icaddress3, iccity, icstate, icpin;
+    RETURN '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblromast WHERE czocode = $1', s) INTO n USING iczocode;
+    IF n > 0 THEN RETURN 'ORA-20001: Zonal Code ' || iczocode || ' has regions.'; END IF;
+    EXECUTE format('DELETE FROM %I.tblzomast WHERE czocode = $1', s) USING iczocode;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(iuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslzonalmast(OUT oresult varchar, IN icfirmnumber varchar, IN iczocode varchar, IN iczoname varchar,
+  IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN icstate varchar, IN iccity varchar, IN icpin varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_zone('dpcdsl', icfirmnumber, iczocode, iczoname, icaddress1, icaddress2, icaddress3, icstate, iccity, icpin, iuact);
+END $$;
+CREATE PROCEDURE zensatro.sp_ndslzonalmast(OUT oresult varchar, IN icfirmnumber varchar, IN iczocode varchar, IN iczoname varchar,
+  IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN icstate varchar, IN iccity varchar, IN icpin varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_zone('dpnsdl', icfirmnumber, iczocode, iczoname, icaddress1, icaddress2, icaddress3, icstate, iccity, icpin, iuact);
+END $$;
+
+-- Region master (FrmCDSLRegionMaster): a region of a zone in each firm of the list; a region with branches stays.
+CREATE PROCEDURE zensatro.sp_cdslregionmast(OUT oresult varchar, IN icfirmnumber varchar, IN iczocode varchar, IN icrocode varchar,
+  IN icroname varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+BEGIN
+  IF iuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpcdsl.tblromast WHERE crocode = icrocode AND nfirmnumber = ANY (firms)) THEN
+      oresult := 'ORA-20001: Region Code ' || icrocode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpcdsl.tblromast (nfirmnumber, czocode, crocode, croname, caddress1, caddress2, caddress3)
+      SELECT f, iczocode, icrocode, icroname, icaddress1, icaddress2, icaddress3 FROM unnest(firms) f;
+    oresult := '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    UPDATE dpcdsl.tblromast SET croname = icroname, caddress1 = icaddress1, caddress2 = icaddress2, caddress3 = icaddress3
+      WHERE crocode = icrocode;
+    oresult := '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    IF EXISTS (SELECT 1 FROM dpcdsl.tblbrmast WHERE crocode = icrocode) THEN
+      oresult := 'ORA-20001: Region Code ' || icrocode || ' has branches.'; RETURN;
+    END IF;
+    DELETE FROM dpcdsl.tblromast WHERE crocode = icrocode;
+    oresult := '99~Record Deleted Successfully';
+  END IF;
+END $$;
+
+-- NSDL group master (FrmNSDLGroupMaster): a group in each firm of the list.
+CREATE PROCEDURE zensatro.sp_nsdlgroupmast(OUT oresult varchar, IN icfirmnumber varchar, IN icgroupcode varchar, IN icgroupname varchar,
+  IN icgroupremark varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+BEGIN
+  IF iuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpnsdl.tblgroup WHERE cgroupcode = icgroupcode AND nfirmnumber = ANY (firms)) THEN
+      oresult := 'ORA-20001: Group Code ' || icgroupcode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpnsdl.tblgroup (nfirmnumber, cgroupcode, cgroupname, cremarks) SELECT f, icgroupcode, icgroupname, icgroupremark FROM unnest(firms) f;
+    oresult := '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    UPDATE dpnsdl.tblgroup SET cgroupname = icgroupname, cremarks = icgroupremark WHERE cgroupcode = icgroupcode;
+    oresult := '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    DELETE FROM dpnsdl.tblgroup WHERE cgroupcode = icgroupcode;
+    oresult := '99~Record Deleted Successfully';
+  END IF;
+END $$;
+
+-- Rejection master (frmCDSLRejectionMaster): a rejection code with its reason, CDSL's in tblrejectionmast, NSDL's in
+-- tblrejreason (the firm number it passes is fixed; the codes are the depository's own).
+CREATE PROCEDURE zensatro.sp_cdslrejectmaster(OUT oresult varchar, IN imuact varchar, IN infirmnumber numeric, IN icrejectioncode varchar,
+  IN icrejectionreason varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF imuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpcdsl.tblrejectionmast WHERE nrejectioncode::text = icrejectioncode) THEN
+      oresult := 'ORA-20001: Rejection Code ' || icrejectioncode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpcdsl.tblrejectionmast (nrejectioncode, crejectiondesc) VALUES (icrejectioncode::numeric, icrejectionreason);
+    oresult := '99~Record Saved Successfully';
+  ELSIF imuact = 'U' THEN
+    UPDATE dpcdsl.tblrejectionmast SET crejectiondesc = icrejectionreason WHERE nrejectioncode::text = icrejectioncode;
+    oresult := '99~Record Updated Successfully';
+  ELSIF imuact = 'D' THEN
+    DELETE FROM dpcdsl.tblrejectionmast WHERE nrejectioncode::text = icrejectioncode;
+    oresult := '99~Record Deleted Successfully';
+  END IF;
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlrejectmaster(OUT oresult varchar, IN imuact varchar, IN infirmnumber numeric, IN icrejectioncode varchar,
+  IN icrejectionreason varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF imuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpnsdl.tblrejreason WHERE crejectioncode = icrejectioncode) THEN
+      oresult := 'ORA-20001: Rejection Code ' || icrejectioncode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpnsdl.tblrejreason (crejectioncode, crejectionreason) VALUES (icrejectioncode, icrejectionreason);
+    oresult := '99~Record Saved Successfully';
+  ELSIF imuact = 'U' THEN
+    UPDATE dpnsdl.tblrejreason SET crejectionreason = icrejectionreason WHERE crejectioncode = icrejectioncode;
+    oresult := '99~Record Updated Successfully';
+  ELSIF imuact = 'D' THEN
+    DELETE FROM dpnsdl.tblrejreason WHERE crejectioncode = icrejectioncode;
+    oresult := '99~Record Deleted Successfully';
+  END IF;
+END $$;
+
+-- Family master (FrmCDSLFamilymaster, CDSL and NSDL): a family of a branch in each firm of the list (its answer is "99"
+-- and the message, which the screen shows as it comes). Each back
+-- office has one branch of its own for the firm, which the family's branch look-up lists.
+INSERT INTO dpcdsl.tblbrmast (nfirmnumber, crocode, cbranchcode, cbranchname, cbranchcity) VALUES (1, 'R01', 'BRF', 'Fort Branch', 'Mumbai');
+INSERT INTO dpnsdl.tblbrmast (nfirmnumber, crocode, cbranchcode, cbranchname, cbranchcity) VALUES (1, 'R01', 'BRF', 'Fort Branch', 'Mumbai');
+CREATE FUNCTION zensatro.save_dp_family(s text, icuact varchar, icfirmnumber varchar, icfamilycode varchar, icfamilyname varchar,
+  icbranchcode varchar, icaddress1 varchar, icaddress2 varchar, icaddress3 varchar, iccountry varchar, icstate varchar, iccity varchar,
+  icpin varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF icuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblfamily WHERE cfamilycode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING icfamilycode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Family Code ' || icfamilycode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblfamily (nfirmnumber, cbranchcode, cfamilycode, cfamilyname, caddress1, caddress2, caddress3, ccity,
+      cstate, ccountry, cpin) SELECT f, $1, $2, $3, $4, $5, $6, $7, $8, $9, $10 FROM unnest($11) f', s)
+      USING icbranchcode, icfamilycode, icfamilyname, icaddress1, icaddress2, icaddress3, iccity, icstate, iccountry, icpin, firms;
+    RETURN '99Record Saved Successfully';
+  ELSIF icuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblfamily SET cfamilyname = $2, caddress1 = $3, caddress2 = $4, caddress3 = $5, ccity = $6, cstate = $7,
+      ccountry = $8, cpin = $9 WHERE cfamilycode = $1', s)
+      USING icfamilycode, icfamilyname, icaddress1, icaddress2, icaddress3, iccity, icstate, iccountry, icpin;
+    RETURN '99Record Updated Successfully';
+  ELSIF icuact = 'D' THEN
+    EXECUTE format('DELETE FROM %I.tblfamily WHERE cfamilycode = $1', s) USING icfamilycode;
+    RETURN '99Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(icuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslfamily(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icfamilycode varchar,
+  IN icfamilyname varchar, IN icbranchcode varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iccountry varchar,
+  IN icstate varchar, IN iccity varchar, IN icpin varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_family('dpcdsl', icuact, icfirmnumber, icfamilycode, icfamilyname, icbranchcode, icaddress1, icaddress2,
+    icaddress3, iccountry, icstate, iccity, icpin);
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlfamily(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icfamilycode varchar,
+  IN icfamilyname varchar, IN icbranchcode varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iccountry varchar,
+  IN icstate varchar, IN iccity varchar, IN icpin varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_family('dpnsdl', icuact, icfirmnumber, icfamilycode, icfamilyname, icbranchcode, icaddress1, icaddress2,
+    icaddress3, iccountry, icstate, iccity, icpin);
+END $$;
+
+-- Remissier masters (FrmCDSLRemissierMaster, FrmNSDLRemissierMaster): a remissier in each firm of the list, of a
+-- branch for CDSL.
+CREATE FUNCTION zensatro.save_dp_remissier(s text, icfirmnumber varchar, icbranchcode varchar, icremissiercode varchar,
+  icremissiername varchar, icremissieraddress1 varchar, icremissieraddress2 varchar, icremissieraddress3 varchar, iuact varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF iuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblremimast WHERE cremissiercode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING icremissiercode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Remissier Code ' || icremissiercode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblremimast (nfirmnumber, cbranchcode, cremissiercode, cremissiername, cremissieraddress1,
+      cremissieraddress2, cremissieraddress3) SELECT f, $1, $2, $3, $4, $5, $6 FROM unnest($7) f', s)
+      USING icbranchcode, icremissiercode, icremissiername, icremissieraddress1, icremissieraddress2, icremissieraddress3, firms;
+    RETURN '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblremimast SET cremissiername = $2, cremissieraddress1 = $3, cremissieraddress2 = $4, cremissieraddress3 = $5
+      WHERE cremissiercode = $1', s) USING icremissiercode, icremissiername, icremissieraddress1, icremissieraddress2, icremissieraddress3;
+    RETURN '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    EXECUTE format('DELETE FROM %I.tblremimast WHERE cremissiercode = $1', s) USING icremissiercode;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(iuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslremissiermast(OUT oresult varchar, IN icfirmnumber varchar, IN icbranchcode varchar,
+  IN icremissiercode varchar, IN icremissiername varchar, IN icremissieraddress1 varchar, IN icremissieraddress2 varchar,
+  IN icremissieraddress3 varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_remissier('dpcdsl', icfirmnumber, icbranchcode, icremissiercode, icremissiername, icremissieraddress1,
+    icremissieraddress2, icremissieraddress3, iuact);
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlremissiermast(OUT oresult varchar, IN icfirmnumber varchar, IN icremissiercode varchar,
+  IN icremissiername varchar, IN icremissieraddress1 varchar, IN icremissieraddress2 varchar, IN icremissieraddress3 varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_remissier('dpnsdl', icfirmnumber, NULL, icremissiercode, icremissiername, icremissieraddress1,
+    icremissieraddress2, icremissieraddress3, iuact);
+END $$;
+
+-- NSDL region master (FrmNSDLRegionMaster): a region of a zone in each firm of the list (its answer is "99" and the
+-- message). The NSDL back office has a zone of its own for the firm, which the region's zone look-up lists.
+INSERT INTO dpnsdl.tblzomast (nfirmnumber, czocode, czoname, ccity) VALUES (1, 'ZN', 'North Zone', 'Delhi');
+CREATE PROCEDURE zensatro.sp_nsdlregionmaster(OUT oresult varchar, IN iuact varchar, IN icfirmnumber varchar, IN icrocode varchar,
+  IN icroname varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN icstate varchar, IN iccity varchar,
+  IN icpin varchar, IN iczocode varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+BEGIN
+  IF iuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpnsdl.tblromast WHERE crocode = icrocode AND nfirmnumber = ANY (firms)) THEN
+      oresult := 'ORA-20001: Region Code ' || icrocode || ' already exists.'; RETURN;
+    END IF;
+    INSERT INTO dpnsdl.tblromast (nfirmnumber, czocode, crocode, croname, caddress1, caddress2, caddress3, ccity, cstate, cpin)
+      SELECT f, iczocode, icrocode, icroname, icaddress1, icaddress2, icaddress3, iccity, icstate, icpin FROM unnest(firms) f;
+    oresult := '99Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    UPDATE dpnsdl.tblromast SET croname = icroname, caddress1 = icaddress1, caddress2 = icaddress2, caddress3 = icaddress3, ccity = iccity,
+      cstate = icstate, cpin = icpin WHERE crocode = icrocode;
+    oresult := '99Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    DELETE FROM dpnsdl.tblromast WHERE crocode = icrocode;
+    oresult := '99Record Deleted Successfully';
+  END IF;
+END $$;
+
+-- General account master (FrmCDSLGeneralAccount, CDSL and NSDL): an account of an account group in each firm of the
+-- list, kept as no DP account ("N"), which the navigator lists. Each back office has the account groups it offers.
+INSERT INTO dpcdsl.tblaccountgroup (caccountgroupcode, caccountgrouptype) VALUES ('EXP', 'Expenses'), ('INC', 'Income');
+INSERT INTO dpnsdl.tblaccountgroup (caccountgroupcode, caccountgrouptype) VALUES ('EXP', 'Expenses'), ('INC', 'Income');
+CREATE FUNCTION zensatro.save_dp_generalacct(s text, icfirmnumber varchar, icacccode varchar, icaccname varchar, icgroupcode varchar,
+  icbranchcode varchar, iuact varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF iuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblgeneralacct WHERE caccountcode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING icacccode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Account Code ' || icacccode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblgeneralacct (nfirmnumber, caccountcode, caccountname, cgroupcode, cbranchcode, cdpaccount)
+      SELECT f, $1, $2, $3, $4, ''N'' FROM unnest($5) f', s) USING icacccode, icaccname, icgroupcode, icbranchcode, firms;
+    RETURN '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblgeneralacct SET caccountname = $2, cgroupcode = $3 WHERE caccountcode = $1', s) USING icacccode, icaccname, icgroupcode;
+    RETURN '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    EXECUTE format('DELETE FROM %I.tblgeneralacct WHERE caccountcode = $1', s) USING icacccode;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(iuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslgeneralaccmast(OUT oresult varchar, IN icfirmnumber varchar, IN icacccode varchar, IN icaccname varchar,
+  IN icgroupcode varchar, IN icbranchcode varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_generalacct('dpcdsl', icfirmnumber, icacccode, icaccname, icgroupcode, icbranchcode, iuact);
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlgeneralaccmast(OUT oresult varchar, IN icfirmnumber varchar, IN icacccode varchar, IN icaccname varchar,
+  IN icgroupcode varchar, IN icbranchcode varchar, IN iuact varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_generalacct('dpnsdl', icfirmnumber, icacccode, icaccname, icgroupcode, icbranchcode, iuact);
+END $$;
