@@ -51,7 +51,8 @@ CREATE TABLE IF NOT EXISTS dpnsdl.tblholiday (
 INSERT INTO ldbo.tblholidaymaster VALUES ('1', DATE '2026-01-26', 'Republic Day', 0, '2025-2026', 'CCMADMIN');
 INSERT INTO dpcdsl.tblholiday VALUES (1, DATE '2026-01-26', 'Republic Day', 'CCMADMIN', DATE '2026-01-01', '2025-2026');
 INSERT INTO dpnsdl.tblholiday VALUES (1, DATE '2026-01-26', 'Republic Day', 'CCMADMIN', DATE '2026-01-01', '2025-2026');
--- Add ("I") the holiday for the firms (L&D, menu index 1) or DP ids (CDSL 2, NSDL 3) of the comma-ended list, change
+-- Add ("I") the holiday for the firms (L&D, menu index 1) or DP ids (CDSL 2, NSDL 3; the screen's firm list offers
+-- the firm numbers, its display the DP ids, so a depository's firm is either) of the comma-ended list, change
 -- its description ("U") or delete it ("D"). The date comes as dd/mm/yyyy, a second time for the depositories. The
 -- screen shows a failure from its eighth character, a success from its third.
 CREATE PROCEDURE zensatro.sp_holidaymaster(OUT oresult varchar, IN icuact varchar, IN inmenuindex numeric, IN icfirmnumber varchar,
@@ -78,30 +79,30 @@ BEGIN
   ELSIF inmenuindex = 2 THEN
     IF icuact = 'I' THEN
       IF EXISTS (SELECT 1 FROM dpcdsl.tblholiday h JOIN dpcdsl.tblcompany c ON c.nfirmnumber = h.nfirmnumber
-                 WHERE h.dholidaydate = d AND c.ndpid::varchar = ANY (firms)) THEN
+                 WHERE h.dholidaydate = d AND (c.ndpid::varchar = ANY (firms) OR c.nfirmnumber::varchar = ANY (firms))) THEN
         oresult := '98~~~~~Holiday already exists for the DP.'; RETURN;
       END IF;
       INSERT INTO dpcdsl.tblholiday SELECT c.nfirmnumber, d, icdescription, icoparator, current_date, icfinancialyear
-        FROM dpcdsl.tblcompany c WHERE c.ndpid::varchar = ANY (firms);
+        FROM dpcdsl.tblcompany c WHERE (c.ndpid::varchar = ANY (firms) OR c.nfirmnumber::varchar = ANY (firms));
     ELSIF icuact = 'U' THEN
       UPDATE dpcdsl.tblholiday SET cholidaydescription = icdescription, coperator = icoparator, dlastmodifieddate = current_date
-       WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpcdsl.tblcompany WHERE ndpid::varchar = ANY (firms));
+       WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpcdsl.tblcompany WHERE ndpid::varchar = ANY (firms) OR nfirmnumber::varchar = ANY (firms));
     ELSE
-      DELETE FROM dpcdsl.tblholiday WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpcdsl.tblcompany WHERE ndpid::varchar = ANY (firms));
+      DELETE FROM dpcdsl.tblholiday WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpcdsl.tblcompany WHERE ndpid::varchar = ANY (firms) OR nfirmnumber::varchar = ANY (firms));
     END IF;
   ELSE
     IF icuact = 'I' THEN
       IF EXISTS (SELECT 1 FROM dpnsdl.tblholiday h JOIN dpnsdl.tblcompany c ON c.nfirmnumber = h.nfirmnumber
-                 WHERE h.dholidaydate = d AND c.cdpid = ANY (firms)) THEN
+                 WHERE h.dholidaydate = d AND (c.cdpid = ANY (firms) OR c.nfirmnumber::varchar = ANY (firms))) THEN
         oresult := '98~~~~~Holiday already exists for the DP.'; RETURN;
       END IF;
       INSERT INTO dpnsdl.tblholiday SELECT c.nfirmnumber, d, icdescription, icoparator, current_date, icfinancialyear
-        FROM dpnsdl.tblcompany c WHERE c.cdpid = ANY (firms);
+        FROM dpnsdl.tblcompany c WHERE (c.cdpid = ANY (firms) OR c.nfirmnumber::varchar = ANY (firms));
     ELSIF icuact = 'U' THEN
       UPDATE dpnsdl.tblholiday SET cholidaydescription = icdescription, coperator = icoparator, dlastmodifieddate = current_date
-       WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpnsdl.tblcompany WHERE cdpid = ANY (firms));
+       WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpnsdl.tblcompany WHERE cdpid = ANY (firms) OR nfirmnumber::varchar = ANY (firms));
     ELSE
-      DELETE FROM dpnsdl.tblholiday WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpnsdl.tblcompany WHERE cdpid = ANY (firms));
+      DELETE FROM dpnsdl.tblholiday WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpnsdl.tblcompany WHERE cdpid = ANY (firms) OR nfirmnumber::varchar = ANY (firms));
     END IF;
   END IF;
   oresult := '99' || CASE icuact WHEN 'I' THEN 'Holiday Saved Successfully' WHEN 'U' THEN 'Holiday Updated Successfully' ELSE 'Holiday Deleted Successfully' END;

@@ -985,14 +985,16 @@ Namespace DevExpress.XtraEditors
             Return Joined()
         End Function
 
-        ''' <summary>Text set by code checks the items it names at once (typed text does when the box is left).</summary>
+        ''' <summary>Text set by code checks the items it names at once (typed text does when the box is left); a text that
+        ''' names none of them stays as it is.</summary>
         Public Overrides Property Text As String
             Get
                 Return MyBase.Text
             End Get
             Set(value As String)
                 MyBase.Text = value
-                CommitText()
+                Dim names = Convert.ToString(value).Split(Properties.SeparatorChar).Select(Function(s) s.Trim()).ToList()
+                If Properties.Items.Any(Function(i) names.Contains(Convert.ToString(i.Value).Trim()) OrElse names.Contains(i.ToString().Trim())) Then CommitText()
             End Set
         End Property
 

@@ -381,4 +381,32 @@ Partial Public Class CdslNsdlMastersTests
             Environment.SetEnvironmentVariable("cdslOutput", folder)
         End Try
     End Sub
+
+    ''' <summary>The CDSL and NSDL holiday masters (the same screen from their items): a holiday for the firm saves as its
+    ''' participant's, Browse finds it by its DP id, Delete removes it.</summary>
+    <Theory>
+    <InlineData("mnuCDSLHolidayMaster", "CDSL Holiday Master", "dpcdsl")>
+    <InlineData("mnuNSDLHolidayMaster", "NSDL Holiday Master", "dpnsdl")>
+    Public Sub DepositoryHolidayMasterAddsFindsAndDeletesAHoliday(item As String, caption As String, schema As String)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, item, "frmHolidayMaster", shown)
+            Assert.Equal(caption, screen.Text)
+            PoaClick(screen, "Add")
+            PoaMember(screen, "ccboFirmnumber").EditValue = "1"
+            PoaMember(screen, "ddpHolidayDate").EditValue = New Date(2026, 10, 2)
+            PoaMember(screen, "ctxtDescription").Text = "Gandhi Jayanti"
+            Assert.Contains($"ZENSATRO - {caption}: Holiday Saved Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal("Gandhi Jayanti|CCMADMIN", PoaRows($"select cholidaydescription, coperator from {schema}.tblholiday where dholidaydate = date '2026-10-02' and nfirmnumber = 1").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
+
+            Assert.Contains(PoaClick(screen, "Browse", "Gandhi Jayanti"), Function(m) m.EndsWith(": Gandhi Jayanti"))
+            Assert.Equal("Gandhi Jayanti", PoaMember(screen, "ctxtDescription").Text)
+            Assert.Contains($"ZENSATRO - {caption}: Holiday Deleted Successfully", PoaClick(screen, "Delete", "Yes"))
+            Assert.Equal(0, PoaRows($"select 1 from {schema}.tblholiday where dholidaydate = date '2026-10-02'").Rows.Count)
+        Finally
+            PoaLeave(menu, item)
+            PoaRows($"delete from {schema}.tblholiday where dholidaydate = date '2026-10-02'")
+        End Try
+    End Sub
 End Class
