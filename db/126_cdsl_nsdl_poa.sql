@@ -244,8 +244,14 @@ CREATE TABLE IF NOT EXISTS dpcdsl.tblcustomersubstatuslookup (ncustomerstatuscod
 CREATE TABLE IF NOT EXISTS dpcdsl.tblstatementfrequencylookup (nstatementfrequency numeric, cstatementdescription varchar(50));
 CREATE TABLE IF NOT EXISTS dpcdsl.tblgeneralcategory (ncatcd numeric, ccatdesc varchar(60));
 CREATE TABLE IF NOT EXISTS dpcdsl.tblstateslookup (cstatename varchar(50));
-CREATE TABLE IF NOT EXISTS dpcdsl.tblexchangemaster (nexchangeid numeric, cexchangename varchar(60));
-CREATE TABLE IF NOT EXISTS dpcdsl.tblcmmaster (ccmid varchar(20), ccmname varchar(100));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblexchangemaster (nexchangeid numeric, nclearinghouseid numeric, cexchshortcode varchar(10));
+ALTER TABLE dpcdsl.tblexchangemaster ADD COLUMN IF NOT EXISTS nclearinghouseid numeric, ADD COLUMN IF NOT EXISTS cexchshortcode varchar(10);
+CREATE TABLE IF NOT EXISTS dpcdsl.tblexchangedetail (nexchangeid numeric, cclearinghousedescription varchar(60));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblcmmaster (nexchangeid numeric, nclearinghouseid numeric, ccmid varchar(20), cunifiedsettaccount varchar(20), ccmname varchar(100));
+ALTER TABLE dpcdsl.tblcmmaster ADD COLUMN IF NOT EXISTS nexchangeid numeric, ADD COLUMN IF NOT EXISTS nclearinghouseid numeric,
+  ADD COLUMN IF NOT EXISTS ccmid varchar(20), ADD COLUMN IF NOT EXISTS cunifiedsettaccount varchar(20), ADD COLUMN IF NOT EXISTS ccmname varchar(100);
+-- The clearing members a master POA maps are those named like the firm's company (its first six letters).
+ALTER TABLE dpcdsl.tblcompanymaster ADD COLUMN IF NOT EXISTS ccompanyname varchar(100);
 INSERT INTO dpcdsl.tblcustomerstatuslookup VALUES (1, 'Individual'), (2, 'Corporate');
 INSERT INTO dpcdsl.tblcustomersubstatuslookup VALUES (1, 1, 'Individual Resident'), (2, 1, 'Corporate Domestic');
 INSERT INTO dpcdsl.tblstatementfrequencylookup VALUES (1, 'Monthly'), (2, 'Quarterly');
@@ -253,13 +259,27 @@ INSERT INTO dpcdsl.tblgeneralcategory VALUES (4, 'MR'), (4, 'MS');
 INSERT INTO dpcdsl.tblstateslookup VALUES ('MAHARASHTRA'), ('KARNATAKA');
 CREATE TABLE zensatro.tblcdslmasterpoa (
   ndpid numeric, cmasterpoaid varchar(20), cpoainternalrefid varchar(20), ncustomerstatuscode numeric, ncustomersubstatuscode numeric,
-  ncustomeroccupation numeric, cpoaname varchar(100));
+  ncustomeroccupation numeric, cpoaname varchar(100), cconfirmationwaived varchar(1), nstatementfrequency numeric, cpannumber varchar(10),
+  nnumberofsigns numeric, cuserfield4 varchar(50), ctitle varchar(10), csuffix varchar(10), caccountname varchar(100),
+  cmiddlename varchar(50), clastname varchar(50), caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  cstate varchar(50), ccity varchar(50), ccountry varchar(50), cpin varchar(10), cfax varchar(20), ctelephone varchar(20),
+  cemail varchar(100), cmasterpoatype varchar(1), nmappingflag numeric, cstatusflag varchar(1));
+-- The screen opens on the first master POA of its DPs.
+INSERT INTO zensatro.tblcdslmasterpoa (ndpid, cmasterpoaid, cpoainternalrefid, ncustomerstatuscode, ncustomersubstatuscode, ncustomeroccupation,
+    cconfirmationwaived, nstatementfrequency, cpannumber, nnumberofsigns, caccountname, caddress1, cstate, ccity, ccountry, cpin,
+    cmasterpoatype, nmappingflag, cstatusflag)
+  VALUES (12345678, '2201000000000001', 'REF2601', 2, 1, 1, 'N', 1, 'AAACS1234F', 1, 'SHARMA FINANCE LTD', '1 Fort Road',
+    'MAHARASHTRA', 'MUMBAI', 'INDIA', '400001', 'R', 2, 'S');
 CREATE TABLE zensatro.tblcdslpoaasnames (ndpid numeric, nasnumber numeric, casname varchar(100));
-CREATE TABLE zensatro.tblcdslpoamultiplesigns (ndpid numeric, cpoainternalrefid varchar(20), cmasterpoaid varchar(20), nsignaturenumber numeric, cstatusflag varchar(1));
-CREATE TABLE zensatro.tblcdslpoacm (ndpid numeric, cmasterpoaid varchar(20), ccmid varchar(20));
+CREATE TABLE zensatro.tblcdslpoamultiplesigns (ndpid numeric, cpoainternalrefid varchar(20), cmasterpoaid varchar(20), nsignaturenumber numeric, cstatusflag varchar(1), pscannedimage bytea, csignscanned varchar(1));
+CREATE TABLE zensatro.tblcdslpoacm (ndpid numeric, cmasterpoaid varchar(20), nexchid numeric, nchid numeric, ccmid varchar(20), ccmboid varchar(20));
 
--- DECODE of a number against integer keys, without a default, as the holiday master (four pairs, its market segment)
--- and the CDSL charges (fifteen pairs, the AMC schedule) name it.
+-- DECODE of a number against integer keys, as the holiday master (four pairs, its market segment), the CDSL charges
+-- (fifteen pairs, the AMC schedule) and the CDSL POA master (two pairs and a default, its mapping flag) name it.
+CREATE FUNCTION zensatro.decode(expr numeric, s1 integer, r1 text, s2 integer, r2 text, otherwise text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE expr WHEN s1 THEN r1 WHEN s2 THEN r2 ELSE otherwise END
+$$;
 CREATE FUNCTION zensatro.decode(expr numeric, s1 integer, r1 text, s2 integer, r2 text, s3 integer, r3 text, s4 integer, r4 text) RETURNS text
 LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE expr WHEN s1 THEN r1 WHEN s2 THEN r2 WHEN s3 THEN r3 WHEN s4 THEN r4 END

@@ -409,4 +409,23 @@ Partial Public Class CdslNsdlMastersTests
             PoaRows($"delete from {schema}.tblholiday where dholidaydate = date '2026-10-02'")
         End Try
     End Sub
+
+    ''' <summary>The CDSL POA master opens on the DP's first master POA and finds it again with Browse.</summary>
+    <Fact>
+    Public Sub CdslPoaMasterShowsAndFindsAMasterPoa()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
+            Assert.True(shown.Count = 0, String.Join(" | ", shown))
+            Assert.Equal("2201000000000001", PoaMember(screen, "ctxtMasterPOAID").Text)
+            Assert.Equal("SHARMA FINANCE LTD", PoaMember(screen, "ctxtFirstName").Text)
+            PoaMember(screen, "ctxtFirstName").Text = ""
+            Assert.Contains(PoaClick(screen, "Browse", "2201000000000001"), Function(m) m.EndsWith(": 2201000000000001"))
+            Assert.Equal("SHARMA FINANCE LTD", PoaMember(screen, "ctxtFirstName").Text)
+            Assert.Equal("MUMBAI", PoaMember(screen, "ctxtCity").Text)
+        Finally
+            PoaLeave(menu, "cdslpoa")
+        End Try
+    End Sub
 End Class
