@@ -51,7 +51,8 @@ CREATE TABLE IF NOT EXISTS dpnsdl.tblholiday (
 INSERT INTO ldbo.tblholidaymaster VALUES ('1', DATE '2026-01-26', 'Republic Day', 0, '2025-2026', 'CCMADMIN');
 INSERT INTO dpcdsl.tblholiday VALUES (1, DATE '2026-01-26', 'Republic Day', 'CCMADMIN', DATE '2026-01-01', '2025-2026');
 INSERT INTO dpnsdl.tblholiday VALUES (1, DATE '2026-01-26', 'Republic Day', 'CCMADMIN', DATE '2026-01-01', '2025-2026');
--- Add ("I") the holiday for the firms (L&D, menu index 1) or DP ids (CDSL 2, NSDL 3) of the comma-ended list, change
+-- Add ("I") the holiday for the firms (L&D, menu index 1) or DP ids (CDSL 2, NSDL 3; the screen's firm list offers
+-- the firm numbers, its display the DP ids, so a depository's firm is either) of the comma-ended list, change
 -- its description ("U") or delete it ("D"). The date comes as dd/mm/yyyy, a second time for the depositories. The
 -- screen shows a failure from its eighth character, a success from its third.
 CREATE PROCEDURE zensatro.sp_holidaymaster(OUT oresult varchar, IN icuact varchar, IN inmenuindex numeric, IN icfirmnumber varchar,
@@ -78,30 +79,30 @@ BEGIN
   ELSIF inmenuindex = 2 THEN
     IF icuact = 'I' THEN
       IF EXISTS (SELECT 1 FROM dpcdsl.tblholiday h JOIN dpcdsl.tblcompany c ON c.nfirmnumber = h.nfirmnumber
-                 WHERE h.dholidaydate = d AND c.ndpid::varchar = ANY (firms)) THEN
+                 WHERE h.dholidaydate = d AND (c.ndpid::varchar = ANY (firms) OR c.nfirmnumber::varchar = ANY (firms))) THEN
         oresult := '98~~~~~Holiday already exists for the DP.'; RETURN;
       END IF;
       INSERT INTO dpcdsl.tblholiday SELECT c.nfirmnumber, d, icdescription, icoparator, current_date, icfinancialyear
-        FROM dpcdsl.tblcompany c WHERE c.ndpid::varchar = ANY (firms);
+        FROM dpcdsl.tblcompany c WHERE (c.ndpid::varchar = ANY (firms) OR c.nfirmnumber::varchar = ANY (firms));
     ELSIF icuact = 'U' THEN
       UPDATE dpcdsl.tblholiday SET cholidaydescription = icdescription, coperator = icoparator, dlastmodifieddate = current_date
-       WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpcdsl.tblcompany WHERE ndpid::varchar = ANY (firms));
+       WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpcdsl.tblcompany WHERE ndpid::varchar = ANY (firms) OR nfirmnumber::varchar = ANY (firms));
     ELSE
-      DELETE FROM dpcdsl.tblholiday WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpcdsl.tblcompany WHERE ndpid::varchar = ANY (firms));
+      DELETE FROM dpcdsl.tblholiday WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpcdsl.tblcompany WHERE ndpid::varchar = ANY (firms) OR nfirmnumber::varchar = ANY (firms));
     END IF;
   ELSE
     IF icuact = 'I' THEN
       IF EXISTS (SELECT 1 FROM dpnsdl.tblholiday h JOIN dpnsdl.tblcompany c ON c.nfirmnumber = h.nfirmnumber
-                 WHERE h.dholidaydate = d AND c.cdpid = ANY (firms)) THEN
+                 WHERE h.dholidaydate = d AND (c.cdpid = ANY (firms) OR c.nfirmnumber::varchar = ANY (firms))) THEN
         oresult := '98~~~~~Holiday already exists for the DP.'; RETURN;
       END IF;
       INSERT INTO dpnsdl.tblholiday SELECT c.nfirmnumber, d, icdescription, icoparator, current_date, icfinancialyear
-        FROM dpnsdl.tblcompany c WHERE c.cdpid = ANY (firms);
+        FROM dpnsdl.tblcompany c WHERE (c.cdpid = ANY (firms) OR c.nfirmnumber::varchar = ANY (firms));
     ELSIF icuact = 'U' THEN
       UPDATE dpnsdl.tblholiday SET cholidaydescription = icdescription, coperator = icoparator, dlastmodifieddate = current_date
-       WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpnsdl.tblcompany WHERE cdpid = ANY (firms));
+       WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpnsdl.tblcompany WHERE cdpid = ANY (firms) OR nfirmnumber::varchar = ANY (firms));
     ELSE
-      DELETE FROM dpnsdl.tblholiday WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpnsdl.tblcompany WHERE cdpid = ANY (firms));
+      DELETE FROM dpnsdl.tblholiday WHERE dholidaydate = d AND nfirmnumber IN (SELECT nfirmnumber FROM dpnsdl.tblcompany WHERE cdpid = ANY (firms) OR nfirmnumber::varchar = ANY (firms));
     END IF;
   END IF;
   oresult := '99' || CASE icuact WHEN 'I' THEN 'Holiday Saved Successfully' WHEN 'U' THEN 'Holiday Updated Successfully' ELSE 'Holiday Deleted Successfully' END;
@@ -147,8 +148,9 @@ CREATE TABLE zensatro.tblnsdlpoa (
   cdpid varchar(10), cpoaid varchar(20), cpoastatus varchar(1), cpoaname varchar(100), cpoashortname varchar(30),
   dactivationdate date, dclosuredate date, ntotalnoofsign numeric, nminnoofsign numeric, cstatuschangereason varchar(100),
   cpoaidtype varchar(1), PRIMARY KEY (cdpid, cpoaid));
--- The screen opens on the first POA id, which its save shows again.
-INSERT INTO zensatro.tblnsdlpoa VALUES ('IN300000', 'POA0001', 'A', 'Default Clearing POA', 'DEFAULT', DATE '2025-04-01', NULL, 1, 1, NULL, 'C');
+-- The screen opens on the first POA id, which its save shows again; its display reads the closure date's first ten
+-- characters, so a POA id it shows has one.
+INSERT INTO zensatro.tblnsdlpoa VALUES ('IN300000', 'POA0001', 'A', 'Default Clearing POA', 'DEFAULT', DATE '2025-04-01', DATE '2999-12-31', 1, 1, NULL, 'C');
 CREATE PROCEDURE zensatro.sp_nsdlpoaidmaster(OUT oresult varchar, IN icuact varchar, IN icdpid varchar, IN icpoaid varchar,
   IN icpoastatus varchar, IN icpoaname varchar, IN icpoashortname varchar, IN idactivationdate varchar, IN idclosuredate varchar,
   IN intotalnoofsign numeric, IN inminnoofsign numeric, IN icstatuschangereason varchar, IN icpoatype varchar)
@@ -193,7 +195,48 @@ INSERT INTO dpcdsl.tblclfees (nfirmnumber, cfeesmaincode, cfeesdescription, cope
   VALUES (1, 'STD', 'Standard', 'CCMADMIN', 0, 'Y', 'N', 0, DATE '1980-01-01', DATE '2999-12-31'),
          (1, 'STD', 'Standard', 'CCMADMIN', 0, 'Y', 'N', 1, DATE '1980-01-01', DATE '2999-12-31'),
          (1, 'STD', 'Standard', 'CCMADMIN', 0, 'Y', 'N', 2, DATE '1980-01-01', DATE '2999-12-31');
-CREATE VIEW dpcdsl.dba_directories AS SELECT 'CDSLOUTPUT'::varchar AS directory_name, 'SYS'::varchar AS owner, '/tmp/ccm/utl_file'::varchar AS directory_path;
+-- The CDSL output directory: the client writes its fee file into <cdslOutput>/cdsloutput (the cdslOutput environment
+-- variable the login reads), here /tmp/ccm/utl_file/cdsloutput.
+CREATE VIEW dpcdsl.dba_directories AS
+  SELECT 'CDSLOUTPUT'::varchar AS directory_name, 'SYS'::varchar AS owner, '/tmp/ccm/utl_file/cdsloutput'::varchar AS directory_path;
+-- A date of the fee file: day first, as the screen writes it, else month first (a culture that writes it so).
+CREATE FUNCTION zensatro.cdsl_fee_date(t varchar) RETURNS date LANGUAGE plpgsql IMMUTABLE AS $$
+BEGIN
+  IF nullif(trim(t), '') IS NULL THEN RETURN NULL; END IF;
+  BEGIN
+    RETURN to_date(split_part(trim(t), ' ', 1), 'DD/MM/YYYY');
+  EXCEPTION WHEN others THEN
+    RETURN to_date(split_part(trim(t), ' ', 1), 'MM/DD/YYYY');
+  END;
+END $$;
+-- Add ("I") a client fee structure for the DP's firm from the fee file (fee code, description, fixed, minimum and
+-- maximum amounts, percentage, per certificate, free instructions, CDSL charges in the rate, from and to date), change
+-- it ("U": its header and its rows again from the file) or delete it ("D"). The screen shows a saved one from the
+-- result's fifth character, a deleted one from its third, a failure from its eighth.
+CREATE PROCEDURE zensatro.sp_cdslclientfees(OUT oresult varchar, IN infirmnumber numeric, IN iuact varchar, IN icfiledirectory varchar,
+  IN icimportfilename varchar, IN icfeesmaincode varchar, IN icfeesdescription varchar, IN insetasdefault numeric,
+  IN inholdingcheck numeric, IN icoperator varchar, IN inamccode numeric)
+LANGUAGE plpgsql AS $$
+DECLARE
+  folder varchar := (SELECT directory_path FROM dpcdsl.dba_directories WHERE directory_name = icfiledirectory);
+BEGIN
+  IF nullif(trim(icfeesmaincode), '') IS NULL THEN oresult := '98~~~~~Fees main code cannot be blank.'; RETURN; END IF;
+  IF iuact = 'I' AND EXISTS (SELECT 1 FROM dpcdsl.tblclfees WHERE cfeesmaincode = icfeesmaincode AND nfirmnumber = infirmnumber) THEN
+    oresult := '98~~~~~Fees code ' || icfeesmaincode || ' already exists.'; RETURN;
+  END IF;
+  DELETE FROM dpcdsl.tblclfees WHERE cfeesmaincode = icfeesmaincode AND nfirmnumber = infirmnumber;
+  IF iuact = 'D' THEN oresult := '99Fees Deleted Successfully'; RETURN; END IF;
+  IF insetasdefault = 1 THEN UPDATE dpcdsl.tblclfees SET csetasdefault = 'N' WHERE nfirmnumber = infirmnumber; END IF;
+  INSERT INTO dpcdsl.tblclfees (nfirmnumber, cfeesmaincode, cfeesdescription, coperator, namccode, csetasdefault, choldingcheck, nfeescode,
+      nfixedamount, nminimum, nmaximum, npercentage, npercertificate, nfreeinstructions, cincludecdslchgsinrate, dfromdate, dtodate)
+    SELECT infirmnumber, icfeesmaincode, icfeesdescription, icoperator, inamccode, CASE WHEN insetasdefault = 1 THEN 'Y' ELSE 'N' END,
+           CASE WHEN inholdingcheck = 1 THEN 'Y' ELSE 'N' END, l[1]::numeric, nullif(trim(l[3]), '')::numeric, nullif(trim(l[4]), '')::numeric,
+           nullif(trim(l[5]), '')::numeric, nullif(trim(l[6]), '')::numeric, nullif(trim(l[7]), '')::numeric, nullif(trim(l[8]), '')::numeric,
+           coalesce(nullif(trim(l[9]), ''), 'N'), zensatro.cdsl_fee_date(l[10]), zensatro.cdsl_fee_date(l[11])
+      FROM zensatro.read_import_file(folder, icimportfilename) AS l
+     WHERE nullif(trim(l[1]), '') IS NOT NULL;
+  oresult := '99~~' || CASE WHEN iuact = 'U' THEN 'Fees Updated Successfully' ELSE 'Fees Saved Successfully' END;
+END $$;
 
 -- CDSL POA master (frmMasterPOA): the master POAs of a DP with their look-ups.
 CREATE TABLE IF NOT EXISTS dpcdsl.tblcustomerstatuslookup (ncustomerstatuscode numeric, ccustomerstatus varchar(50));
@@ -201,8 +244,14 @@ CREATE TABLE IF NOT EXISTS dpcdsl.tblcustomersubstatuslookup (ncustomerstatuscod
 CREATE TABLE IF NOT EXISTS dpcdsl.tblstatementfrequencylookup (nstatementfrequency numeric, cstatementdescription varchar(50));
 CREATE TABLE IF NOT EXISTS dpcdsl.tblgeneralcategory (ncatcd numeric, ccatdesc varchar(60));
 CREATE TABLE IF NOT EXISTS dpcdsl.tblstateslookup (cstatename varchar(50));
-CREATE TABLE IF NOT EXISTS dpcdsl.tblexchangemaster (nexchangeid numeric, cexchangename varchar(60));
-CREATE TABLE IF NOT EXISTS dpcdsl.tblcmmaster (ccmid varchar(20), ccmname varchar(100));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblexchangemaster (nexchangeid numeric, nclearinghouseid numeric, cexchshortcode varchar(10));
+ALTER TABLE dpcdsl.tblexchangemaster ADD COLUMN IF NOT EXISTS nclearinghouseid numeric, ADD COLUMN IF NOT EXISTS cexchshortcode varchar(10);
+CREATE TABLE IF NOT EXISTS dpcdsl.tblexchangedetail (nexchangeid numeric, cclearinghousedescription varchar(60));
+CREATE TABLE IF NOT EXISTS dpcdsl.tblcmmaster (nexchangeid numeric, nclearinghouseid numeric, ccmid varchar(20), cunifiedsettaccount varchar(20), ccmname varchar(100));
+ALTER TABLE dpcdsl.tblcmmaster ADD COLUMN IF NOT EXISTS nexchangeid numeric, ADD COLUMN IF NOT EXISTS nclearinghouseid numeric,
+  ADD COLUMN IF NOT EXISTS ccmid varchar(20), ADD COLUMN IF NOT EXISTS cunifiedsettaccount varchar(20), ADD COLUMN IF NOT EXISTS ccmname varchar(100);
+-- The clearing members a master POA maps are those named like the firm's company (its first six letters).
+ALTER TABLE dpcdsl.tblcompanymaster ADD COLUMN IF NOT EXISTS ccompanyname varchar(100);
 INSERT INTO dpcdsl.tblcustomerstatuslookup VALUES (1, 'Individual'), (2, 'Corporate');
 INSERT INTO dpcdsl.tblcustomersubstatuslookup VALUES (1, 1, 'Individual Resident'), (2, 1, 'Corporate Domestic');
 INSERT INTO dpcdsl.tblstatementfrequencylookup VALUES (1, 'Monthly'), (2, 'Quarterly');
@@ -210,13 +259,27 @@ INSERT INTO dpcdsl.tblgeneralcategory VALUES (4, 'MR'), (4, 'MS');
 INSERT INTO dpcdsl.tblstateslookup VALUES ('MAHARASHTRA'), ('KARNATAKA');
 CREATE TABLE zensatro.tblcdslmasterpoa (
   ndpid numeric, cmasterpoaid varchar(20), cpoainternalrefid varchar(20), ncustomerstatuscode numeric, ncustomersubstatuscode numeric,
-  ncustomeroccupation numeric, cpoaname varchar(100));
+  ncustomeroccupation numeric, cpoaname varchar(100), cconfirmationwaived varchar(1), nstatementfrequency numeric, cpannumber varchar(10),
+  nnumberofsigns numeric, cuserfield4 varchar(50), ctitle varchar(10), csuffix varchar(10), caccountname varchar(100),
+  cmiddlename varchar(50), clastname varchar(50), caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100),
+  cstate varchar(50), ccity varchar(50), ccountry varchar(50), cpin varchar(10), cfax varchar(20), ctelephone varchar(20),
+  cemail varchar(100), cmasterpoatype varchar(1), nmappingflag numeric, cstatusflag varchar(1));
+-- The screen opens on the first master POA of its DPs.
+INSERT INTO zensatro.tblcdslmasterpoa (ndpid, cmasterpoaid, cpoainternalrefid, ncustomerstatuscode, ncustomersubstatuscode, ncustomeroccupation,
+    cconfirmationwaived, nstatementfrequency, cpannumber, nnumberofsigns, caccountname, caddress1, cstate, ccity, ccountry, cpin,
+    cmasterpoatype, nmappingflag, cstatusflag)
+  VALUES (12345678, '2201000000000001', 'REF2601', 2, 1, 1, 'N', 1, 'AAACS1234F', 1, 'SHARMA FINANCE LTD', '1 Fort Road',
+    'MAHARASHTRA', 'MUMBAI', 'INDIA', '400001', 'R', 2, 'S');
 CREATE TABLE zensatro.tblcdslpoaasnames (ndpid numeric, nasnumber numeric, casname varchar(100));
-CREATE TABLE zensatro.tblcdslpoamultiplesigns (ndpid numeric, cpoainternalrefid varchar(20), cmasterpoaid varchar(20), nsignaturenumber numeric, cstatusflag varchar(1));
-CREATE TABLE zensatro.tblcdslpoacm (ndpid numeric, cmasterpoaid varchar(20), ccmid varchar(20));
+CREATE TABLE zensatro.tblcdslpoamultiplesigns (ndpid numeric, cpoainternalrefid varchar(20), cmasterpoaid varchar(20), nsignaturenumber numeric, cstatusflag varchar(1), pscannedimage bytea, csignscanned varchar(1));
+CREATE TABLE zensatro.tblcdslpoacm (ndpid numeric, cmasterpoaid varchar(20), nexchid numeric, nchid numeric, ccmid varchar(20), ccmboid varchar(20));
 
--- DECODE of a number against integer keys, without a default, as the holiday master (four pairs, its market segment)
--- and the CDSL charges (fifteen pairs, the AMC schedule) name it.
+-- DECODE of a number against integer keys, as the holiday master (four pairs, its market segment), the CDSL charges
+-- (fifteen pairs, the AMC schedule) and the CDSL POA master (two pairs and a default, its mapping flag) name it.
+CREATE FUNCTION zensatro.decode(expr numeric, s1 integer, r1 text, s2 integer, r2 text, otherwise text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE expr WHEN s1 THEN r1 WHEN s2 THEN r2 ELSE otherwise END
+$$;
 CREATE FUNCTION zensatro.decode(expr numeric, s1 integer, r1 text, s2 integer, r2 text, s3 integer, r3 text, s4 integer, r4 text) RETURNS text
 LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE expr WHEN s1 THEN r1 WHEN s2 THEN r2 WHEN s3 THEN r3 WHEN s4 THEN r4 END
