@@ -236,6 +236,7 @@ Partial Public Class CdslNsdlMastersTests
             PoaMember(screen, "ctxtDescription").Text = "Sharma Finance POA"
             PoaMember(screen, "ctxtShortname").Text = "SHARMA"
             PoaMember(screen, "dactivedate").EditValue = New Date(2026, 4, 1)
+            PoaMember(screen, "dDeactivationdate").EditValue = New Date(2031, 3, 31)
             PoaMember(screen, "nctxtTotalSign").Text = "2"
             PoaMember(screen, "nctxtMinSign").Text = "1"
             Assert.Contains("ZENSATRO - NSDL POA master: Record Saved Successfully", PoaClick(screen, "Save", "Yes"))
@@ -297,6 +298,134 @@ Partial Public Class CdslNsdlMastersTests
         Finally
             PoaLeave(menu, "mnuldNbfcPoaslipmast")
             PoaRows("delete from ldbo.tblnbfcpoaslipbook where cclientcode = '2601'")
+        End Try
+    End Sub
+
+    ''' <summary>On a Branch login the NSDL POA master adds, finds and deletes a POA id through the service's host.</summary>
+    <Fact>
+    Public Sub NsdlPoaMasterSavesFindsAndDeletesThroughTheServiceOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim menu As WindowsApplication1.frmMenu = Nothing
+            Try
+                menu = OtherMastersTests.LoggedInMenu(branch:=True)
+                Dim shown As List(Of String) = Nothing
+                Dim screen = PoaOpened(menu, "nsdlpoa", "frmNSDLPOAmaster", shown)
+                Assert.True(screen IsNot Nothing AndAlso shown.Count = 0, String.Join(" | ", shown))
+                Assert.Equal("POA0001", PoaMember(screen, "ctxtPOAID").Text)
+                PoaClick(screen, "Add")
+                PoaMember(screen, "leDPID").EditValue = "IN300000"
+                PoaMember(screen, "ctxtPOAID").Text = "POA2602"
+                PoaMember(screen, "cmbStatus").Text = "ACTIVE"
+                PoaMember(screen, "cmbPOAIDtype").Text = "INDIVIDUAL"
+                PoaMember(screen, "ctxtDescription").Text = "Branch POA"
+                PoaMember(screen, "dactivedate").EditValue = New Date(2026, 4, 1)
+                PoaMember(screen, "dDeactivationdate").EditValue = New Date(2031, 3, 31)
+                Assert.Contains("ZENSATRO - NSDL POA master: Record Saved Successfully", PoaClick(screen, "Save", "Yes"))
+                Assert.Equal("Branch POA", CStr(PoaRows("select cpoaname from tblnsdlpoa where cpoaid = 'POA2602'").Rows(0)(0)))
+                Assert.Contains(PoaClick(screen, "Browse", "POA2602"), Function(m) m.EndsWith(": POA2602"))
+                Assert.Equal("Branch POA", PoaMember(screen, "ctxtDescription").Text, ignoreCase:=True)
+                Assert.Contains("ZENSATRO - NSDL POA master: Record Deleted Successfully", PoaClick(screen, "Delete", "Yes"))
+                Assert.Equal(0, PoaRows("select 1 from tblnsdlpoa where cpoaid = 'POA2602'").Rows.Count)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If menu IsNot Nothing Then PoaLeave(menu, "nsdlpoa")
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>The CDSL charges through their toolbar: add a fee structure for the DP with its fee codes' amounts and save
+    ''' (its rows go to the procedure as a file in the CDSL output folder, which the login takes from the cdslOutput
+    ''' variable), find it with Browse, change its description, delete it.</summary>
+    <Fact>
+    Public Sub CdslChargesAddFindChangeAndDeleteAFeeStructure()
+        Dim folder = Environment.GetEnvironmentVariable("cdslOutput")
+        Environment.SetEnvironmentVariable("cdslOutput", "/tmp/ccm/utl_file")
+        IO.Directory.CreateDirectory("/tmp/ccm/utl_file/cdsloutput")
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "mnuCDSLCharges", "frmCDSLCharges", shown)
+            Assert.Equal("STD", PoaMember(screen, "ctxtMainCode").Text)
+
+            PoaClick(screen, "Add")
+            Assert.Equal("12345678", PoaMember(screen, "leDP").Text)
+            PoaMember(screen, "ctxtMainCode").Text = "GOLD"
+            PoaMember(screen, "ctxtDesc").Text = "Gold plan"
+            Dim amc As DevExpress.XtraEditors.LookUpEdit = PoaMember(screen, "leAMC")
+            amc.EditValue = "Quarterly"
+            PoaReplying("OK", Sub() screen.GetType().GetMethod("leAMC_Validating", PoaAny).Invoke(screen, {amc, New System.ComponentModel.CancelEventArgs()}))
+            Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = PoaMember(screen, "grvwCharges")
+            Assert.Equal(2, grid.RowCount)
+            grid.SetRowCellValue(0, "FixedAmt", "300")
+            grid.SetRowCellValue(1, "FixedAmt", "15")
+            grid.SetRowCellValue(1, "MinAmt", "10")
+            Assert.Contains("ZENSATRO - CDSL Charges Master: Fees Saved Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal({"1|Gold plan|6|300", "2|Gold plan|6|15"},
+                         PoaRows("select nfeescode, cfeesdescription, namccode, nfixedamount from dpcdsl.tblclfees where cfeesmaincode = 'GOLD' order by nfeescode").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+
+            PoaMember(screen, "ctxtDesc").Text = ""
+            Assert.Contains(PoaClick(screen, "Browse", "GOLD"), Function(m) m.EndsWith(": GOLD"))
+            Assert.Equal("Gold plan", PoaMember(screen, "ctxtDesc").Text)
+
+            PoaClick(screen, "Edit")
+            PoaMember(screen, "ctxtDesc").Text = "Gold plan 2026"
+            Assert.Contains("ZENSATRO - CDSL Charges Master: Fees Updated Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal({"1|Gold plan 2026|300", "2|Gold plan 2026|15"},
+                         PoaRows("select nfeescode, cfeesdescription, nfixedamount from dpcdsl.tblclfees where cfeesmaincode = 'GOLD' order by nfeescode").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+
+            Assert.Contains("ZENSATRO - CDSL Charges Master: Fees Deleted Successfully", PoaClick(screen, "Delete", "Yes"))
+            Assert.Equal(0, PoaRows("select 1 from dpcdsl.tblclfees where cfeesmaincode = 'GOLD'").Rows.Count)
+        Finally
+            PoaLeave(menu, "mnuCDSLCharges")
+            Environment.SetEnvironmentVariable("cdslOutput", folder)
+        End Try
+    End Sub
+
+    ''' <summary>The CDSL and NSDL holiday masters (the same screen from their items): a holiday for the firm saves as its
+    ''' participant's, Browse finds it by its DP id, Delete removes it.</summary>
+    <Theory>
+    <InlineData("mnuCDSLHolidayMaster", "CDSL Holiday Master", "dpcdsl")>
+    <InlineData("mnuNSDLHolidayMaster", "NSDL Holiday Master", "dpnsdl")>
+    Public Sub DepositoryHolidayMasterAddsFindsAndDeletesAHoliday(item As String, caption As String, schema As String)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, item, "frmHolidayMaster", shown)
+            Assert.Equal(caption, screen.Text)
+            PoaClick(screen, "Add")
+            PoaMember(screen, "ccboFirmnumber").EditValue = "1"
+            PoaMember(screen, "ddpHolidayDate").EditValue = New Date(2026, 10, 2)
+            PoaMember(screen, "ctxtDescription").Text = "Gandhi Jayanti"
+            Assert.Contains($"ZENSATRO - {caption}: Holiday Saved Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal("Gandhi Jayanti|CCMADMIN", PoaRows($"select cholidaydescription, coperator from {schema}.tblholiday where dholidaydate = date '2026-10-02' and nfirmnumber = 1").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
+
+            Assert.Contains(PoaClick(screen, "Browse", "Gandhi Jayanti"), Function(m) m.EndsWith(": Gandhi Jayanti"))
+            Assert.Equal("Gandhi Jayanti", PoaMember(screen, "ctxtDescription").Text)
+            Assert.Contains($"ZENSATRO - {caption}: Holiday Deleted Successfully", PoaClick(screen, "Delete", "Yes"))
+            Assert.Equal(0, PoaRows($"select 1 from {schema}.tblholiday where dholidaydate = date '2026-10-02'").Rows.Count)
+        Finally
+            PoaLeave(menu, item)
+            PoaRows($"delete from {schema}.tblholiday where dholidaydate = date '2026-10-02'")
+        End Try
+    End Sub
+
+    ''' <summary>The CDSL POA master opens on the DP's first master POA and finds it again with Browse.</summary>
+    <Fact>
+    Public Sub CdslPoaMasterShowsAndFindsAMasterPoa()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
+            Assert.True(shown.Count = 0, String.Join(" | ", shown))
+            Assert.Equal("2201000000000001", PoaMember(screen, "ctxtMasterPOAID").Text)
+            Assert.Equal("SHARMA FINANCE LTD", PoaMember(screen, "ctxtFirstName").Text)
+            PoaMember(screen, "ctxtFirstName").Text = ""
+            Assert.Contains(PoaClick(screen, "Browse", "2201000000000001"), Function(m) m.EndsWith(": 2201000000000001"))
+            Assert.Equal("SHARMA FINANCE LTD", PoaMember(screen, "ctxtFirstName").Text)
+            Assert.Equal("MUMBAI", PoaMember(screen, "ctxtCity").Text)
+        Finally
+            PoaLeave(menu, "cdslpoa")
         End Try
     End Sub
 End Class
