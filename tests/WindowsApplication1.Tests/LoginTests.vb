@@ -7,12 +7,12 @@ Imports Xunit
 <Assembly: TestFramework("WindowsApplication1.Tests.KeepingTheTestDomain", "WindowsApplication1.Tests")>
 
 ''' <summary>
-''' xunit's own framework, with two guards against Mono's libgdiplus, which is not made for fonts deleted on another
-''' thread: a font that no window holds any more is left to the end of the test host instead of being deleted by the
-''' finalizer thread while the windows' thread draws text (that corrupted the heap, "double free or corruption" in
-''' GdipDeleteFont, in about one run in three); and the tests' AppDomain is not unloaded after the run, which finalized
-''' every object still held at once. Mono keeps a domain whose unload handler throws; the runner goes on and sends the
-''' results, and the test host is ended with the domain.
+''' xunit's own framework, with two guards against Mono's libgdiplus, which is not made for its objects deleted on one
+''' thread while another draws: a font, picture, graphics or other drawing object that no window holds any more is left
+''' to the end of the test host instead of being deleted by the finalizer thread while the tests' thread draws (that
+''' corrupted the heap now and then, "double free or corruption" in GdipDeleteFont, or in cairo_surface_destroy); and the
+''' tests' AppDomain is not unloaded after the run, which finalized every object still held at once. Mono keeps a domain
+''' whose unload handler throws; the runner goes on and sends the results, and the test host is ended with the domain.
 ''' </summary>
 Public Class KeepingTheTestDomain
     Inherits Sdk.XunitTestFramework
@@ -20,14 +20,17 @@ Public Class KeepingTheTestDomain
         MyBase.New(sink)
         AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Throw New CannotUnloadAppDomainException("kept until the test host ends")
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
-        Dim hidden = Reflection.BindingFlags.NonPublic
-        Call New HarmonyLib.Harmony("WindowsApplication1.Tests").Patch(
-            GetType(Drawing.Font).GetMethod("Finalize", hidden Or Reflection.BindingFlags.Instance),
-            prefix:=New HarmonyLib.HarmonyMethod(GetType(KeepingTheTestDomain).GetMethod(NameOf(LeavingTheFont), hidden Or Reflection.BindingFlags.Static)))
+        Dim hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly
+        Dim harmony As New HarmonyLib.Harmony("WindowsApplication1.Tests")
+        Dim leaving As New HarmonyLib.HarmonyMethod(GetType(KeepingTheTestDomain).GetMethod(NameOf(LeavingTheObject), hidden Or Reflection.BindingFlags.Static))
+        For Each drawingType In GetType(Drawing.Font).Assembly.GetTypes()
+            Dim finalizer = drawingType.GetMethod("Finalize", hidden Or Reflection.BindingFlags.Instance, Nothing, Type.EmptyTypes, Nothing)
+            If finalizer IsNot Nothing AndAlso Not drawingType.IsGenericTypeDefinition Then harmony.Patch(finalizer, prefix:=leaving)
+        Next
     End Sub
 
-    ''' <summary>Runs before Font.Finalize and skips it.</summary>
-    Private Shared Function LeavingTheFont() As Boolean
+    ''' <summary>Runs before a drawing object's Finalize and skips it.</summary>
+    Private Shared Function LeavingTheObject() As Boolean
         Return False
     End Function
 End Class
