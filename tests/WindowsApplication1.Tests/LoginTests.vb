@@ -8,9 +8,9 @@ Imports Xunit
 
 ''' <summary>
 ''' xunit's own framework, with two guards against Mono's libgdiplus, which is not made for its objects deleted on one
-''' thread while another draws: a font, picture, graphics or other drawing object that no window holds any more is left
-''' to the end of the test host instead of being deleted by the finalizer thread while the tests' thread draws (that
-''' corrupted the heap now and then, "double free or corruption" in GdipDeleteFont, or in cairo_surface_destroy); and the
+''' thread while another draws: a font, picture, graphics or other drawing object that no window holds any more is not
+''' deleted by the finalizer thread while the tests' thread draws (that corrupted the heap now and then, "double free or
+''' corruption" in GdipDeleteFont, or in cairo_surface_destroy), but disposed on the windows' thread when it is idle; and the
 ''' tests' AppDomain is not unloaded after the run, which finalized every object still held at once. Mono keeps a domain
 ''' whose unload handler throws; the runner goes on and sends the results, and the test host is ended with the domain.
 ''' </summary>
@@ -23,16 +23,32 @@ Public Class KeepingTheTestDomain
         Dim hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly
         Dim harmony As New HarmonyLib.Harmony("WindowsApplication1.Tests")
         Dim leaving As New HarmonyLib.HarmonyMethod(GetType(KeepingTheTestDomain).GetMethod(NameOf(LeavingTheObject), hidden Or Reflection.BindingFlags.Static))
+        AddHandler Application.Idle, AddressOf DisposingTheLeftObjects
         For Each drawingType In GetType(Drawing.Font).Assembly.GetTypes()
             Dim finalizer = drawingType.GetMethod("Finalize", hidden Or Reflection.BindingFlags.Instance, Nothing, Type.EmptyTypes, Nothing)
             If finalizer IsNot Nothing AndAlso Not drawingType.IsGenericTypeDefinition Then harmony.Patch(finalizer, prefix:=leaving)
         Next
     End Sub
 
-    ''' <summary>Runs before a drawing object's Finalize and skips it.</summary>
-    Private Shared Function LeavingTheObject() As Boolean
+    Private Shared ReadOnly LeftObjects As New Concurrent.ConcurrentQueue(Of IDisposable)
+
+    ''' <summary>Runs before a drawing object's Finalize and skips it: the object waits for the windows' thread.</summary>
+    Private Shared Function LeavingTheObject(__instance As Object) As Boolean
+        Dim left = TryCast(__instance, IDisposable)
+        If left IsNot Nothing Then LeftObjects.Enqueue(left)
         Return False
     End Function
+
+    Private Shared Sub DisposingTheLeftObjects(sender As Object, e As EventArgs)
+        Dim left As IDisposable = Nothing
+        While LeftObjects.TryDequeue(left)
+            Try
+                left.Dispose()
+            Catch ex As Exception
+                ' an object its finalizer would have freed quietly
+            End Try
+        End While
+    End Sub
 End Class
 
 ' Drives the client's HO login through frmLogin's own code, as frmMenu's relogin does (OnLoginLoad, OnConnect,
