@@ -234,16 +234,17 @@ Friend Module ClientMasterJvGlobals
     End Function
 
     ''' <summary>The L&amp;D master screen the JV tab belongs to: the open client master.</summary>
-    Friend ReadOnly Property frmLDMaster As JvMasterScreen
+    Friend ReadOnly Property frmLDMaster As ClientMasterAsMainScreen
         Get
-            Return New JvMasterScreen(gfrmClientMaster)
+            Return New ClientMasterAsMainScreen(gfrmClientMaster)
         End Get
     End Property
 End Module
 
-''' <summary>The client master as the other program's L&amp;D master screen: the signed-in login, its L&amp;D tab, and the
-''' code that stands for all firms, which this program has none of.</summary>
-Friend NotInheritable Class JvMasterScreen
+''' <summary>The client master as the other programs' L&amp;D master screen (the JV tab's frmLDMaster) and Dalvezo main
+''' screen (pubMainForm): the signed-in login, whose record is open (blank before a login), its L&amp;D tab, and the code
+''' that stands for all firms, which this program has none of.</summary>
+Friend NotInheritable Class ClientMasterAsMainScreen
     Private ReadOnly moForm As FrmClientMaster_New
 
     Friend Sub New(ByVal poForm As FrmClientMaster_New)
@@ -251,6 +252,12 @@ Friend NotInheritable Class JvMasterScreen
     End Sub
 
     Friend ReadOnly Property loginid As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
+
+    Friend ReadOnly Property pubrecid As String
         Get
             Return gcUserId
         End Get
@@ -292,34 +299,12 @@ Friend Module ClientMasterDalvezoGlobals
         CatchOperations(ex, frm)
     End Sub
 
-    Friend ReadOnly Property pubMainForm As DalvezoMainScreen
+    Friend ReadOnly Property pubMainForm As ClientMasterAsMainScreen
         Get
-            Return New DalvezoMainScreen(gfrmClientMaster)
+            Return New ClientMasterAsMainScreen(gfrmClientMaster)
         End Get
     End Property
 End Module
-
-''' <summary>The client master as the Dalvezo program's main screen: its record is open for the signed-in user (blank
-''' before a login), and its L&amp;D tab.</summary>
-Friend NotInheritable Class DalvezoMainScreen
-    Private ReadOnly moForm As FrmClientMaster_New
-
-    Friend Sub New(ByVal poForm As FrmClientMaster_New)
-        moForm = poForm
-    End Sub
-
-    Friend ReadOnly Property pubrecid As String
-        Get
-            Return gcUserId
-        End Get
-    End Property
-
-    Friend ReadOnly Property loUsrLDDetails As UsrLDDetails
-        Get
-            Return moForm.loUsrLDDetails
-        End Get
-    End Property
-End Class
 
 ' The other program's common module and data object that the NORBENO tab's code boxes (UsrNORBENODet.2) name: inside
 ' the tab, as "Common" names System.Data.Common for every other file. Its record is open for the signed-in user, its
