@@ -14,12 +14,12 @@ Public Class OtherMastersTests
     Friend Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            LoginTests.Answering(Sub()
+            Dim shown = LoginTests.Answering(Sub()
                                      ok = login.OnLoginLoad()
                                      Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
                                      ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
                                  End Sub)
-            Assert.True(ok)
+            Assert.True(ok, String.Join(" | ", shown))
         End Using
         Dim forms = Program.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Any).GetValue(Nothing)
         Dim menu As WindowsApplication1.frmMenu = forms.GetType().GetProperty("frmMenu", Any).GetValue(forms)
