@@ -292,3 +292,59 @@ LANGUAGE sql IMMUTABLE AS $$
     WHEN s8 THEN r8 WHEN s9 THEN r9 WHEN s10 THEN r10 WHEN s11 THEN r11 WHEN s12 THEN r12 WHEN s13 THEN r13 WHEN s14 THEN r14
     WHEN s15 THEN r15 END
 $$;
+
+-- The CDSL POA master's save (PK_POAASSIGNMENT.SP_POAASSIGNMENT, the package a schema): add ("I"), change ("U") or
+-- delete ("D") a DP's master POA. Its three files come by FTP into the folder it names (the database's import
+-- folder): the DP's authorised signatories (number, name), the POA's signatures (reference, master POA id,
+-- signature number, status, scan) and its clearing member accounts (exchange|clearing house|CM id|account|Y/N|);
+-- mapping flag 1 maps the accounts marked Y, 3 all of them, 2 none. The screen shows the result from its third
+-- character.
+CREATE SCHEMA IF NOT EXISTS pk_poaassignment;
+GRANT USAGE ON SCHEMA pk_poaassignment TO dba;
+CREATE PROCEDURE pk_poaassignment.sp_poaassignment(OUT oresult varchar, icuact varchar, indpid numeric, icpoainternalrefid varchar,
+  icmasterpoaid varchar, inbostatuscode numeric, inbosubstatuscode numeric, icconfirmationwaived varchar, instatementfrequency numeric,
+  icpannumber varchar, innoofsigns numeric, icaccountname varchar, icaddress1 varchar, icaddress2 varchar, icaddress3 varchar,
+  iccity varchar, icstate varchar, iccountry varchar, icpin varchar, ictelephone varchar, icfax varchar, icemail varchar,
+  ictitle varchar, icsuffix varchar, icmiddlename varchar, iclastname varchar, incustomeroccupation numeric, icuserfield4 varchar,
+  inuserfield5 numeric, icsignfolder varchar, icfilename varchar, icfiledirectory varchar, icrescansigns varchar,
+  icfilenameforpoasing varchar, icmasterpoatype varchar, inmappingflag numeric, icpoacmfile varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  id varchar := nullif(trim(icmasterpoaid), '');
+BEGIN
+  IF id IS NULL OR indpid IS NULL THEN oresult := '98DP ID and Master POA ID cannot be blank'; RETURN; END IF;
+  IF icuact = 'D' THEN
+    DELETE FROM zensatro.tblcdslpoacm WHERE ndpid = indpid AND cmasterpoaid = id;
+    DELETE FROM zensatro.tblcdslpoamultiplesigns WHERE ndpid = indpid AND cmasterpoaid = id;
+    DELETE FROM zensatro.tblcdslmasterpoa WHERE ndpid = indpid AND cmasterpoaid = id;
+    oresult := '99Record Deleted Successfully'; RETURN;
+  ELSIF icuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM zensatro.tblcdslmasterpoa WHERE ndpid = indpid AND cmasterpoaid = id) THEN
+      oresult := '98Master POA ID ' || id || ' already exists for the DP'; RETURN;
+    END IF;
+    INSERT INTO zensatro.tblcdslmasterpoa (ndpid, cmasterpoaid, cstatusflag) VALUES (indpid, id, 'S');
+  ELSIF icuact <> 'U' THEN
+    oresult := '97Unknown action ' || coalesce(icuact, ''); RETURN;
+  END IF;
+  UPDATE zensatro.tblcdslmasterpoa SET cpoainternalrefid = icpoainternalrefid, ncustomerstatuscode = inbostatuscode,
+         ncustomersubstatuscode = inbosubstatuscode, ncustomeroccupation = incustomeroccupation, cconfirmationwaived = icconfirmationwaived,
+         nstatementfrequency = instatementfrequency, cpannumber = icpannumber, nnumberofsigns = innoofsigns, cuserfield4 = icuserfield4,
+         ctitle = ictitle, csuffix = icsuffix, caccountname = trim(icaccountname), cmiddlename = icmiddlename, clastname = iclastname,
+         caddress1 = icaddress1, caddress2 = icaddress2, caddress3 = icaddress3, cstate = icstate, ccity = iccity, ccountry = iccountry,
+         cpin = icpin, cfax = icfax, ctelephone = ictelephone, cemail = icemail, cmasterpoatype = nullif(trim(icmasterpoatype), ''),
+         nmappingflag = inmappingflag
+   WHERE ndpid = indpid AND cmasterpoaid = id;
+  DELETE FROM zensatro.tblcdslpoaasnames WHERE ndpid = indpid;
+  INSERT INTO zensatro.tblcdslpoaasnames SELECT indpid, nullif(trim(l[1]), '')::numeric, trim(l[2])
+    FROM zensatro.read_import_file(icfiledirectory, icfilename) AS l WHERE trim(coalesce(l[2], '')) <> '';
+  DELETE FROM zensatro.tblcdslpoamultiplesigns WHERE ndpid = indpid AND cmasterpoaid = id;
+  INSERT INTO zensatro.tblcdslpoamultiplesigns (ndpid, cpoainternalrefid, cmasterpoaid, nsignaturenumber, cstatusflag, csignscanned)
+    SELECT indpid, icpoainternalrefid, id, trim(l[3])::numeric, upper(left(trim(l[4]), 1)), icrescansigns
+      FROM zensatro.read_import_file(icfiledirectory, icfilenameforpoasing) AS l WHERE trim(coalesce(l[3], '')) <> '';
+  DELETE FROM zensatro.tblcdslpoacm WHERE ndpid = indpid AND cmasterpoaid = id;
+  INSERT INTO zensatro.tblcdslpoacm
+    SELECT indpid, id, nullif(split_part(c, '|', 1), '')::numeric, nullif(split_part(c, '|', 2), '')::numeric, split_part(c, '|', 3), split_part(c, '|', 4)
+      FROM (SELECT array_to_string(l, ',') AS c FROM zensatro.read_import_file(icfiledirectory, icpoacmfile) AS l) cm
+     WHERE split_part(c, '|', 3) <> '' AND (inmappingflag = 3 OR (inmappingflag = 1 AND split_part(c, '|', 5) = 'Y'));
+  oresult := '99' || CASE WHEN icuact = 'I' THEN 'Record Saved Successfully' ELSE 'Record Updated Successfully' END;
+END $$;

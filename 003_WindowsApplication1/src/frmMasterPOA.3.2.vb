@@ -91,7 +91,7 @@ Partial Public Class frmMasterPOA
             leStatement.EditValue = odt.Rows(0)("NSTATEMENTFREQUENCY").ToString.Trim()
             leStatement.Text = odt.Rows(0)("CSTATEMENTDESCRIPTION").ToString.Trim()
 
-            leOccupation.EditValue = odt.Rows(0)("CCUSTOMEROCCUPATIONTYPE").ToString.Trim()
+            leOccupation.EditValue = odt.Rows(0)("NCUSTOMEROCCUPATION").ToString.Trim()
             ctxtPANNumber.Text = odt.Rows(0)("CPANNUMBER").ToString.Trim()
 
             leOccupation.Text = odt.Rows(0)("CCUSTOMEROCCUPATIONTYPE").ToString.Trim()
@@ -324,8 +324,8 @@ Partial Public Class frmMasterPOA
     End Sub
 
     ''' <summary>
-    ''' Delete only checks the permission and that a master POA id is loaded, then sets the mode to
-    ''' "D".
+    ''' Delete checks the permission and that a master POA id is loaded, then sets the mode to "D"
+    ''' and frees Save, which sends it.
     ''' </summary>
     Private Sub frmMasterPOA_frmDelete() Handles Me.frmDelete
         Try
@@ -342,6 +342,7 @@ Partial Public Class frmMasterPOA
                 Exit Sub
             End If
             mCucat = "D"
+            moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Edit")
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try

@@ -428,4 +428,53 @@ Partial Public Class CdslNsdlMastersTests
             PoaLeave(menu, "cdslpoa")
         End Try
     End Sub
+
+    ''' <summary>The CDSL POA master through its toolbar: add a DP's master POA and save (its signatory, signature and
+    ''' clearing member files go by FTP to the import folder, PK_POAASSIGNMENT.SP_POAASSIGNMENT keeps it), find it with
+    ''' Browse, delete it (Delete, then Save).</summary>
+    <Fact>
+    Public Sub CdslPoaMasterAddsFindsChangesAndDeletesAMasterPoa()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim menu = OtherMastersTests.LoggedInMenu()
+            Try
+                Dim shown As List(Of String) = Nothing
+                Dim screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
+                PoaClick(screen, "Add")
+                ' The DP look-up's display field is the hidden string table's (empty): the DP id is typed.
+                PoaMember(screen, "leDP").EditValue = "12345678"
+                PoaMember(screen, "leDP").Text = "12345678"
+                Dim reference As Control = PoaMember(screen, "ctxtUniqueRef")
+                reference.Text = "2201000000000002"
+                GetType(Control).GetMethod("OnLostFocus", PoaAny).Invoke(reference, {EventArgs.Empty})
+                PoaMember(screen, "leStatus").EditValue = 2
+                PoaMember(screen, "leSubStatus").EditValue = 1
+                PoaMember(screen, "leStatement").EditValue = 1
+                PoaMember(screen, "leOccupation").EditValue = 2
+                PoaMember(screen, "leStatename").EditValue = "KARNATAKA"
+                PoaMember(screen, "ctxtFirstName").Text = "GUPTA CAPITAL LTD"
+                PoaMember(screen, "ctxtPANNumber").Text = "AAACG1234K"
+                PoaMember(screen, "ctxtAddress1").Text = "2 MG Road"
+                PoaMember(screen, "ctxtCity").Text = "BENGALURU"
+                PoaMember(screen, "ctxtCountry").Text = "INDIA"
+                PoaMember(screen, "ctxtPinCode").Text = "560001"
+                PoaMember(screen, "cmbMappingFlag").Text = "2-Unmap CM Accounts"
+                Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Saved Successfully"))
+                Assert.Equal(3, ftp.Received.Count)
+                Assert.Equal("12345678|GUPTA CAPITAL LTD|BENGALURU|KARNATAKA|2|2|S",
+                             PoaRows("select ndpid, caccountname, ccity, cstate, ncustomerstatuscode, nmappingflag, cstatusflag from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
+
+                PoaMember(screen, "ctxtFirstName").Text = ""
+                Assert.Contains(PoaClick(screen, "Browse", "2201000000000002"), Function(m) m.EndsWith(": 2201000000000002"))
+                Assert.Equal("GUPTA CAPITAL LTD", PoaMember(screen, "ctxtFirstName").Text)
+
+                PoaClick(screen, "Delete")
+                Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Deleted Successfully"))
+                Assert.Equal(0, PoaRows("select 1 from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Count)
+                Assert.Equal(1, PoaRows("select 1 from tblcdslmasterpoa where cmasterpoaid = '2201000000000001'").Rows.Count)
+            Finally
+                PoaLeave(menu, "cdslpoa")
+                PoaRows("delete from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'")
+            End Try
+        End Using
+    End Sub
 End Class
