@@ -348,3 +348,58 @@ BEGIN
      WHERE split_part(c, '|', 3) <> '' AND (inmappingflag = 3 OR (inmappingflag = 1 AND split_part(c, '|', 5) = 'Y'));
   oresult := '99' || CASE WHEN icuact = 'I' THEN 'Record Saved Successfully' ELSE 'Record Updated Successfully' END;
 END $$;
+
+-- The debarred entity master (FrmCDSLDebarredEntityMaster): add ("I"), change ("U") or delete ("D") an entity of the
+-- depository's firm (the screen sends the firm 2), CDSL's by its name, NSDL's by its code (the next one on an add).
+-- Dates come as dd-Mon-yyyy. The screen shows the result from its third character.
+CREATE PROCEDURE zensatro.sp_cdsldebbaredmaster(OUT oresult varchar, imuact varchar, infirmnumber varchar, icaccountname varchar,
+  icaddress1 varchar, icaddress2 varchar, icaddress3 varchar, iccity varchar, inpincode varchar, icpannumber varchar,
+  ictelephone1 varchar, ictelephone2 varchar, idstartdate varchar, idenddate varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firm numeric := nullif(trim(infirmnumber), '')::numeric;
+  name varchar := upper(trim(icaccountname));
+BEGIN
+  IF coalesce(name, '') = '' THEN oresult := '98Entity name cannot be left blank'; RETURN; END IF;
+  IF imuact = 'D' THEN
+    DELETE FROM dpcdsl.tbldebarredentity WHERE nfirmnumber = firm AND upper(trim(caccountname)) = name;
+    oresult := '99Record Deleted Successfully'; RETURN;
+  ELSIF imuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpcdsl.tbldebarredentity WHERE upper(trim(caccountname)) = name) THEN
+      oresult := '98Entity Name Already Exist.'; RETURN;
+    END IF;
+    INSERT INTO dpcdsl.tbldebarredentity (nfirmnumber, caccountname) VALUES (firm, trim(icaccountname));
+  END IF;
+  UPDATE dpcdsl.tbldebarredentity SET cpannumber = icpannumber, caddress1 = icaddress1, caddress2 = icaddress2, caddress3 = icaddress3,
+         ccity = iccity, npincode = nullif(trim(inpincode), '')::numeric, ctelephone1 = ictelephone1, ctelephone2 = ictelephone2,
+         dstartdate = to_date(idstartdate, 'DD-Mon-YYYY'), denddate = to_date(idenddate, 'DD-Mon-YYYY')
+   WHERE nfirmnumber = firm AND upper(trim(caccountname)) = name;
+  oresult := '99' || CASE WHEN imuact = 'I' THEN 'Record Saved Successfully' ELSE 'Record Updated Successfully' END;
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdldebbaredmaster(OUT oresult varchar, imuact varchar, infirmnumber varchar, incode varchar,
+  icaccountname varchar, icaddress1 varchar, icaddress2 varchar, icaddress3 varchar, iccity varchar, inpincode varchar,
+  icpannumber varchar, ictelephone1 varchar, ictelephone2 varchar, idstartdate varchar, idenddate varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firm numeric := nullif(trim(infirmnumber), '')::numeric;
+  code numeric := nullif(trim(incode), '')::numeric;
+BEGIN
+  IF imuact = 'D' THEN
+    DELETE FROM dpnsdl.tbldebarredentity WHERE nfirmnumber = firm AND ncode = code;
+    oresult := '99Record Deleted Successfully'; RETURN;
+  END IF;
+  IF coalesce(trim(icaccountname), '') = '' THEN oresult := '98Entity name cannot be left blank'; RETURN; END IF;
+  IF imuact = 'I' THEN
+    IF EXISTS (SELECT 1 FROM dpnsdl.tbldebarredentity WHERE upper(trim(caccountname)) = upper(trim(icaccountname))) THEN
+      oresult := '98Entity Name Already Exist.'; RETURN;
+    END IF;
+    code := (SELECT coalesce(max(ncode), 0) + 1 FROM dpnsdl.tbldebarredentity);
+    INSERT INTO dpnsdl.tbldebarredentity (nfirmnumber, ncode) VALUES (firm, code);
+  END IF;
+  UPDATE dpnsdl.tbldebarredentity SET caccountname = trim(icaccountname), cpannumber = icpannumber, caddress1 = icaddress1,
+         caddress2 = icaddress2, caddress3 = icaddress3, ccity = iccity, npincode = nullif(trim(inpincode), '')::numeric,
+         ctelephone1 = ictelephone1, ctelephone2 = ictelephone2, dstartdate = to_date(idstartdate, 'DD-Mon-YYYY'),
+         denddate = to_date(idenddate, 'DD-Mon-YYYY')
+   WHERE nfirmnumber = firm AND ncode = code;
+  oresult := '99' || CASE WHEN imuact = 'I' THEN 'Record Saved Successfully' ELSE 'Record Updated Successfully' END;
+END $$;

@@ -477,4 +477,28 @@ Partial Public Class CdslNsdlMastersTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>The debarred entity master saves an entity in its depository's table, of the firm 2 its code sends (the
+    ''' NSDL one under its next code).</summary>
+    <Theory>
+    <InlineData("mnuCDSLDebarredEntityMaster", "dpcdsl")>
+    <InlineData("mnuNSDLDebarredMaster", "dpnsdl")>
+    Public Sub DebarredEntityMasterSavesAnEntity(item As String, schema As String)
+        Dim opened = OtherMastersTests.Opened(item, "FrmCDSLDebarredEntityMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Type(screen, "cTxtEntityName", "Vikas Traders")
+            OtherMastersTests.Type(screen, "cTxtPanNo", "AAAFV1234B")
+            OtherMastersTests.Type(screen, "cTxtAddress1", "4 Dalal Street")
+            OtherMastersTests.Type(screen, "cTxtCity", "MUMBAI")
+            OtherMastersTests.Type(screen, "cTxtPinCode", "400001")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal("2|1|AAAFV1234B|MUMBAI|400001|2999-12-31", PoaRows($"select nfirmnumber, coalesce(ncode, 1), cpannumber, ccity, npincode, to_char(denddate, 'YYYY-MM-DD') from {schema}.tbldebarredentity where caccountname = 'Vikas Traders'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
+        Finally
+            OtherMastersTests.Leave(opened)
+            PoaRows($"delete from {schema}.tbldebarredentity where caccountname = 'Vikas Traders'")
+        End Try
+    End Sub
 End Class
