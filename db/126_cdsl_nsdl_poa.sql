@@ -403,3 +403,22 @@ BEGIN
    WHERE nfirmnumber = firm AND ncode = code;
   oresult := '99' || CASE WHEN imuact = 'I' THEN 'Record Saved Successfully' ELSE 'Record Updated Successfully' END;
 END $$;
+
+-- The SMS message details (FrmCDSLSMSMessageDetails, FrmNSDLSMSMessageDetails): Edit changes the message of an SMS
+-- output type in the depository's SMS types (db/990's views of tblsmstype). The NSDL screen sends the action
+-- before the firm, the CDSL one the firm first. Both screens look for another program's "OK", on which this
+-- program's data layer rolls back: the procedures answer this program's "99", and the screens show the message.
+CREATE PROCEDURE zensatro.sp_cdslsmsmessagedetails(OUT oresult varchar, infirmnumber numeric, imuact varchar, insmsoutputtype numeric,
+  icsmsmessage varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  UPDATE dpcdsl.tblsmstype SET csmsmessage = icsmsmessage WHERE nsmsoutputtype = insmsoutputtype::text;
+  oresult := CASE WHEN FOUND THEN '99Message Updated Successfully' ELSE '98SMS code ' || coalesce(insmsoutputtype::text, '') || ' not found' END;
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlsmsmessagedetails(OUT oresult varchar, icuact varchar, infirmnumber numeric, insmsoutputtype numeric,
+  icsmsmessage varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  UPDATE dpnsdl.tblsmstype SET csmsmessage = icsmsmessage WHERE nsmsoutputtype = insmsoutputtype::text;
+  oresult := CASE WHEN FOUND THEN '99Message Updated Successfully' ELSE '98SMS code ' || coalesce(insmsoutputtype::text, '') || ' not found' END;
+END $$;

@@ -501,4 +501,27 @@ Partial Public Class CdslNsdlMastersTests
             PoaRows($"delete from {schema}.tbldebarredentity where caccountname = 'Vikas Traders'")
         End Try
     End Sub
+
+    ''' <summary>The CDSL and NSDL SMS message details: Browse finds an SMS code, Edit changes its message and Save keeps
+    ''' it (the depository's procedure; the screen shows its answer).</summary>
+    <Theory>
+    <InlineData("mnuCDSLSMSMessageDetails", "FrmCDSLSMSMessageDetails")>
+    <InlineData("mnuNSDLSMSMessageDetails", "FrmNSDLSMSMessageDetails")>
+    Public Sub SmsMessageDetailsChangeACodesMessage(item As String, screenName As String)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim original = PoaRows("select csmsmessage from zensatro.tblsmstype where nsmsoutputtype = '2'").Rows(0)(0)
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, item, screenName, shown)
+            Assert.Contains(PoaClick(screen, "Browse", "Bank Detail Change"), Function(m) m.EndsWith(": Bank Detail Change"))
+            Assert.Equal("2", PoaMember(screen, "cTxtSMSCode").Text)
+            PoaClick(screen, "Edit")
+            PoaMember(screen, "MeMessage").Text = "Dear <CLIENTNAME>, your bank is now <BANKNAME>"
+            Assert.Contains("SMS Message Details Save: Message Updated Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal("Dear <CLIENTNAME>, your bank is now <BANKNAME>", CStr(PoaRows("select csmsmessage from zensatro.tblsmstype where nsmsoutputtype = '2'").Rows(0)(0)))
+        Finally
+            PoaLeave(menu, item)
+            PoaRows("update zensatro.tblsmstype set csmsmessage = " & If(IsDBNull(original), "null", "'" & CStr(original).Replace("'", "''") & "'") & " where nsmsoutputtype = '2'")
+        End Try
+    End Sub
 End Class
