@@ -431,7 +431,7 @@ Partial Public Class CdslNsdlMastersTests
 
     ''' <summary>The CDSL POA master through its toolbar: add a DP's master POA and save (its signatory, signature and
     ''' clearing member files go by FTP to the import folder, PK_POAASSIGNMENT.SP_POAASSIGNMENT keeps it), find it with
-    ''' Browse, delete it (Delete, then Save).</summary>
+    ''' Browse, change its city, delete it (Delete, then Save).</summary>
     <Fact>
     Public Sub CdslPoaMasterAddsFindsChangesAndDeletesAMasterPoa()
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
@@ -463,9 +463,15 @@ Partial Public Class CdslNsdlMastersTests
                 Assert.Equal("12345678|GUPTA CAPITAL LTD|BENGALURU|KARNATAKA|2|2|S",
                              PoaRows("select ndpid, caccountname, ccity, cstate, ncustomerstatuscode, nmappingflag, cstatusflag from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
 
-                PoaMember(screen, "ctxtFirstName").Text = ""
+                ' Opened afresh, the screen finds it with Browse and Edit changes its city.
+                PoaLeave(menu, "cdslpoa")
+                screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
                 Assert.Contains(PoaClick(screen, "Browse", "2201000000000002"), Function(m) m.EndsWith(": 2201000000000002"))
                 Assert.Equal("GUPTA CAPITAL LTD", PoaMember(screen, "ctxtFirstName").Text)
+                PoaClick(screen, "Edit")
+                PoaMember(screen, "ctxtCity").Text = "MYSURU"
+                Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Updated Successfully"))
+                Assert.Equal("MYSURU|2", CStr(PoaRows("select ccity || '|' || ncustomeroccupation from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows(0)(0)))
 
                 PoaClick(screen, "Delete")
                 Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Deleted Successfully"))
