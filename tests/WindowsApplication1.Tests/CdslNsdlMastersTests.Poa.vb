@@ -410,7 +410,7 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
-    ''' <summary>The CDSL POA master opens on the DP's first master POA and finds it again with Browse.</summary>
+    ''' <summary>The CDSL POA master opens on the DP's first master POA, finds it again with Browse and exports the list.</summary>
     <Fact>
     Public Sub CdslPoaMasterShowsAndFindsAMasterPoa()
         Dim menu = OtherMastersTests.LoggedInMenu()
@@ -424,6 +424,8 @@ Partial Public Class CdslNsdlMastersTests
             Assert.Contains(PoaClick(screen, "Browse", "2201000000000001"), Function(m) m.EndsWith(": 2201000000000001"))
             Assert.Equal("SHARMA FINANCE LTD", PoaMember(screen, "ctxtFirstName").Text)
             Assert.Equal("MUMBAI", PoaMember(screen, "ctxtCity").Text)
+            ' Excel lists the master POAs in the spreadsheet window.
+            Assert.Contains(PoaClick(screen, "Excel"), Function(m) m.Contains("2201000000000001|12345678|SHARMA FINANCE LTD|REF2601"))
         Finally
             PoaLeave(menu, "cdslpoa")
         End Try
@@ -508,8 +510,8 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
-    ''' <summary>The CDSL and NSDL SMS message details: Browse finds an SMS code, Edit changes its message and Save keeps
-    ''' it (the depository's procedure; the screen shows its answer).</summary>
+    ''' <summary>The CDSL and NSDL SMS message details: Browse finds an SMS code, Excel lists the codes, Edit changes its
+    ''' message and Save keeps it (the depository's procedure; the screen shows its answer).</summary>
     <Theory>
     <InlineData("mnuCDSLSMSMessageDetails", "FrmCDSLSMSMessageDetails")>
     <InlineData("mnuNSDLSMSMessageDetails", "FrmNSDLSMSMessageDetails")>
@@ -521,6 +523,7 @@ Partial Public Class CdslNsdlMastersTests
             Dim screen = PoaOpened(menu, item, screenName, shown)
             Assert.Contains(PoaClick(screen, "Browse", "Bank Detail Change"), Function(m) m.EndsWith(": Bank Detail Change"))
             Assert.Equal("2", PoaMember(screen, "cTxtSMSCode").Text)
+            Assert.Contains(PoaClick(screen, "Excel"), Function(m) m.Contains("2|Bank Detail Change"))
             PoaClick(screen, "Edit")
             PoaMember(screen, "MeMessage").Text = "Dear <CLIENTNAME>, your bank is now <BANKNAME>"
             Assert.Contains("SMS Message Details Save: Message Updated Successfully", PoaClick(screen, "Save", "Yes"))
