@@ -410,7 +410,7 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
-    ''' <summary>The CDSL POA master opens on the DP's first master POA and finds it again with Browse.</summary>
+    ''' <summary>The CDSL POA master opens on the DP's first master POA, finds it again with Browse and exports the list.</summary>
     <Fact>
     Public Sub CdslPoaMasterShowsAndFindsAMasterPoa()
         Dim menu = OtherMastersTests.LoggedInMenu()
@@ -424,8 +424,113 @@ Partial Public Class CdslNsdlMastersTests
             Assert.Contains(PoaClick(screen, "Browse", "2201000000000001"), Function(m) m.EndsWith(": 2201000000000001"))
             Assert.Equal("SHARMA FINANCE LTD", PoaMember(screen, "ctxtFirstName").Text)
             Assert.Equal("MUMBAI", PoaMember(screen, "ctxtCity").Text)
+            ' Excel lists the master POAs in the spreadsheet window.
+            Assert.Contains(PoaClick(screen, "Excel"), Function(m) m.Contains("2201000000000001|12345678|SHARMA FINANCE LTD|REF2601"))
         Finally
             PoaLeave(menu, "cdslpoa")
+        End Try
+    End Sub
+
+    ''' <summary>The CDSL POA master through its toolbar: add a DP's master POA and save (its signatory, signature and
+    ''' clearing member files go by FTP to the import folder, PK_POAASSIGNMENT.SP_POAASSIGNMENT keeps it), find it with
+    ''' Browse, change its city, delete it (Delete, then Save).</summary>
+    <Fact>
+    Public Sub CdslPoaMasterAddsFindsChangesAndDeletesAMasterPoa()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim menu = OtherMastersTests.LoggedInMenu()
+            Try
+                Dim shown As List(Of String) = Nothing
+                Dim screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
+                PoaClick(screen, "Add")
+                ' The DP look-up's display field is the hidden string table's (empty): the DP id is typed.
+                PoaMember(screen, "leDP").EditValue = "12345678"
+                PoaMember(screen, "leDP").Text = "12345678"
+                Dim reference As Control = PoaMember(screen, "ctxtUniqueRef")
+                reference.Text = "2201000000000002"
+                GetType(Control).GetMethod("OnLostFocus", PoaAny).Invoke(reference, {EventArgs.Empty})
+                PoaMember(screen, "leStatus").EditValue = 2
+                PoaMember(screen, "leSubStatus").EditValue = 1
+                PoaMember(screen, "leStatement").EditValue = 1
+                PoaMember(screen, "leOccupation").EditValue = 2
+                PoaMember(screen, "leStatename").EditValue = "KARNATAKA"
+                PoaMember(screen, "ctxtFirstName").Text = "GUPTA CAPITAL LTD"
+                PoaMember(screen, "ctxtPANNumber").Text = "AAACG1234K"
+                PoaMember(screen, "ctxtAddress1").Text = "2 MG Road"
+                PoaMember(screen, "ctxtCity").Text = "BENGALURU"
+                PoaMember(screen, "ctxtCountry").Text = "INDIA"
+                PoaMember(screen, "ctxtPinCode").Text = "560001"
+                PoaMember(screen, "cmbMappingFlag").Text = "2-Unmap CM Accounts"
+                Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Saved Successfully"))
+                Assert.Equal(3, ftp.Received.Count)
+                Assert.Equal("12345678|GUPTA CAPITAL LTD|BENGALURU|KARNATAKA|2|2|S",
+                             PoaRows("select ndpid, caccountname, ccity, cstate, ncustomerstatuscode, nmappingflag, cstatusflag from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
+
+                ' Opened afresh, the screen finds it with Browse and Edit changes its city.
+                PoaLeave(menu, "cdslpoa")
+                screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
+                Assert.Contains(PoaClick(screen, "Browse", "2201000000000002"), Function(m) m.EndsWith(": 2201000000000002"))
+                Assert.Equal("GUPTA CAPITAL LTD", PoaMember(screen, "ctxtFirstName").Text)
+                PoaClick(screen, "Edit")
+                PoaMember(screen, "ctxtCity").Text = "MYSURU"
+                Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Updated Successfully"))
+                Assert.Equal("MYSURU|2", CStr(PoaRows("select ccity || '|' || ncustomeroccupation from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows(0)(0)))
+
+                PoaClick(screen, "Delete")
+                Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Deleted Successfully"))
+                Assert.Equal(0, PoaRows("select 1 from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Count)
+                Assert.Equal(1, PoaRows("select 1 from tblcdslmasterpoa where cmasterpoaid = '2201000000000001'").Rows.Count)
+            Finally
+                PoaLeave(menu, "cdslpoa")
+                PoaRows("delete from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'")
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>The debarred entity master saves an entity in its depository's table, of the firm 2 its code sends (the
+    ''' NSDL one under its next code).</summary>
+    <Theory>
+    <InlineData("mnuCDSLDebarredEntityMaster", "dpcdsl")>
+    <InlineData("mnuNSDLDebarredMaster", "dpnsdl")>
+    Public Sub DebarredEntityMasterSavesAnEntity(item As String, schema As String)
+        Dim opened = OtherMastersTests.Opened(item, "FrmCDSLDebarredEntityMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Type(screen, "cTxtEntityName", "Vikas Traders")
+            OtherMastersTests.Type(screen, "cTxtPanNo", "AAAFV1234B")
+            OtherMastersTests.Type(screen, "cTxtAddress1", "4 Dalal Street")
+            OtherMastersTests.Type(screen, "cTxtCity", "MUMBAI")
+            OtherMastersTests.Type(screen, "cTxtPinCode", "400001")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal("2|1|AAAFV1234B|MUMBAI|400001|2999-12-31", PoaRows($"select nfirmnumber, coalesce(ncode, 1), cpannumber, ccity, npincode, to_char(denddate, 'YYYY-MM-DD') from {schema}.tbldebarredentity where caccountname = 'Vikas Traders'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
+        Finally
+            OtherMastersTests.Leave(opened)
+            PoaRows($"delete from {schema}.tbldebarredentity where caccountname = 'Vikas Traders'")
+        End Try
+    End Sub
+
+    ''' <summary>The CDSL and NSDL SMS message details: Browse finds an SMS code, Excel lists the codes, Edit changes its
+    ''' message and Save keeps it (the depository's procedure; the screen shows its answer).</summary>
+    <Theory>
+    <InlineData("mnuCDSLSMSMessageDetails", "FrmCDSLSMSMessageDetails")>
+    <InlineData("mnuNSDLSMSMessageDetails", "FrmNSDLSMSMessageDetails")>
+    Public Sub SmsMessageDetailsChangeACodesMessage(item As String, screenName As String)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim original = PoaRows("select csmsmessage from zensatro.tblsmstype where nsmsoutputtype = '2'").Rows(0)(0)
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, item, screenName, shown)
+            Assert.Contains(PoaClick(screen, "Browse", "Bank Detail Change"), Function(m) m.EndsWith(": Bank Detail Change"))
+            Assert.Equal("2", PoaMember(screen, "cTxtSMSCode").Text)
+            Assert.Contains(PoaClick(screen, "Excel"), Function(m) m.Contains("2|Bank Detail Change"))
+            PoaClick(screen, "Edit")
+            PoaMember(screen, "MeMessage").Text = "Dear <CLIENTNAME>, your bank is now <BANKNAME>"
+            Assert.Contains("SMS Message Details Save: Message Updated Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal("Dear <CLIENTNAME>, your bank is now <BANKNAME>", CStr(PoaRows("select csmsmessage from zensatro.tblsmstype where nsmsoutputtype = '2'").Rows(0)(0)))
+        Finally
+            PoaLeave(menu, item)
+            PoaRows("update zensatro.tblsmstype set csmsmessage = " & If(IsDBNull(original), "null", "'" & CStr(original).Replace("'", "''") & "'") & " where nsmsoutputtype = '2'")
         End Try
     End Sub
 End Class
