@@ -372,4 +372,22 @@ Partial Public Class frmMenu
         mnuNSDLRejectionMast.Enabled = False
     End Sub
 
+    Private Sub mnuCDSLVoucherSeries_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLVoucherSeries.ItemClick
+        MainformDisplay()
+        Dim objCDSLVoucherSeries As New FrmCDSLVoucherSeriesMast(New DpDetail(Depository.CDSL))
+        objCDSLVoucherSeries.MdiParent = Me
+        objCDSLVoucherSeries.Show()
+        mnuCDSLVoucherSeries.Enabled = False
+    End Sub
+
+    Private Sub mnuNSDLVoucherSeries_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLVoucherSeries.ItemClick
+        MainformDisplay()
+        ' The NSDL voucher series reuses the CDSL form class, with the depository carried in
+        ' DpDetail.
+        Dim objCDSLVoucherSeries As New FrmCDSLVoucherSeriesMast(New DpDetail(Depository.NSDL))
+        objCDSLVoucherSeries.MdiParent = Me
+        objCDSLVoucherSeries.Show()
+        mnuNSDLVoucherSeries.Enabled = False
+    End Sub
+
 End Class

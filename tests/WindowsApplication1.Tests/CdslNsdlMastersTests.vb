@@ -52,6 +52,29 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
+    ''' <summary>The voucher series master opens from its CDSL and NSDL items; its series list comes from TORVEDOR's hidden
+    ''' strings (getCDSLVoucherSeriesMast), so it opens with the program's error on that query.</summary>
+    <Theory>
+    <InlineData("mnuCDSLVoucherSeries")>
+    <InlineData("mnuNSDLVoucherSeries")>
+    Public Sub VoucherSeriesMasterOpensWithItsListQueryError(item As String)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
+        Try
+            Dim shown = OtherMastersTests.Doing(Sub() button.PerformClick())
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmCDSLVoucherSeriesMast" AndAlso Not f.IsDisposed)
+            Assert.True(screen.Visible)
+            Assert.False(button.Enabled)
+            Assert.NotEmpty(shown)
+            Assert.All(shown, Sub(m) Assert.Contains("Method : LD_DataTable", m))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            button.Enabled = True
+        End Try
+    End Sub
+
     ''' <summary>Clicks the screen's toolbar button of that name (its menu bar, mnuBarAutomate, as LD_ToolBar names each
     ''' button by its caption) and answers what it shows as OtherMastersTests.Doing does.</summary>
     Friend Shared Function Press(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
