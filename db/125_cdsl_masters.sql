@@ -455,3 +455,40 @@ BEGIN
     iccouriercity, iccourierstate, iccouriercountry, iccourierzip, iccourierphone1, iccourierphone2, iccourierfax, iccourieremail,
     iccouriercontactpersonname, iccouriercontactpersondesg, icuact);
 END $$;
+
+-- Promoters master (frmCDSLPromotersDefMasters): a client's promoter ISINs from the screen's file (ISIN code, name a
+-- line) in the depository's output directory, the last part of icfiledirectory ("D:\CDSLOUTPUT"); add ("I"), change
+-- ("U": the client's ISINs again from the file) or delete ("D"). The screen passes the fixed firm 2: a firm of no
+-- company stands for the client's own. The screen shows the result from its third character.
+CREATE VIEW dpnsdl.dba_directories AS
+  SELECT 'NSDLOUTPUT'::varchar AS directory_name, 'SYS'::varchar AS owner, '/tmp/ccm/utl_file/nsdloutput'::varchar AS directory_path;
+CREATE PROCEDURE zensatro.sp_cdslpromotersmaster(OUT oresult varchar, IN infirmnumber numeric, IN iuact varchar, IN icclientid varchar,
+  IN icparam varchar, IN icfilename varchar, IN icfiledirectory varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  s text := CASE WHEN icparam = 'NSDL' THEN 'dpnsdl' ELSE 'dpcdsl' END;
+  dir varchar := upper(regexp_replace(coalesce(icfiledirectory, ''), '^.*[\\/]', ''));
+  folder varchar;
+  firm numeric;
+  n integer;
+BEGIN
+  EXECUTE format('SELECT directory_path FROM %I.dba_directories WHERE directory_name = $1', s) INTO folder USING dir;
+  EXECUTE format('SELECT coalesce((SELECT nfirmnumber FROM %I.tblcompany WHERE nfirmnumber = $1),
+    (SELECT min(nfirmnumber) FROM %I.tblclientmaster WHERE cclientboid = $2))', s, s) INTO firm USING infirmnumber, icclientid;
+  IF firm IS NULL THEN oresult := '01Client ' || coalesce(icclientid, '') || ' is not in the client master.'; RETURN; END IF;
+  IF iuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblpromoters WHERE nfirmnumber = $1 AND cclientboid = $2', s) INTO n USING firm, icclientid;
+    IF n > 0 THEN oresult := '01Promoters of client ' || icclientid || ' already exist.'; RETURN; END IF;
+  END IF;
+  EXECUTE format('DELETE FROM %I.tblpromoters WHERE nfirmnumber = $1 AND cclientboid = $2', s) USING firm, icclientid;
+  IF iuact = 'D' THEN oresult := '99Record Deleted Successfully'; RETURN; END IF;
+  EXECUTE format('INSERT INTO %I.tblpromoters (nfirmnumber, cclientboid, cisincode)
+    SELECT DISTINCT $1, $2, trim(l[1]) FROM zensatro.read_import_file($3, $4) AS l WHERE nullif(trim(l[1]), '''') IS NOT NULL', s)
+    USING firm, icclientid, folder, icfilename;
+  oresult := CASE WHEN iuact = 'U' THEN '99Record Updated Successfully' ELSE '99Record Saved Successfully' END;
+END $$;
+-- A client of the firm and ISINs in each back office, for the promoters master.
+INSERT INTO dpcdsl.tblclientmaster (nfirmnumber, cclientboid, cclientname) VALUES (1, '1234567800000011', 'ANIL KAPOOR');
+INSERT INTO dpnsdl.tblclientmaster (nfirmnumber, cclientboid, cclientname) VALUES (1, '10000011', 'ANIL KAPOOR');
+INSERT INTO dpcdsl.tblisin (cisincode, cisinshortname) VALUES ('INE002A01018', 'RELIANCE IND'), ('INE467B01029', 'TCS LTD');
+INSERT INTO dpnsdl.tblisin (cisincode, cisinshortname) VALUES ('INE002A01018', 'RELIANCE IND'), ('INE467B01029', 'TCS LTD');

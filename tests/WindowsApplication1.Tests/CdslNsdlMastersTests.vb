@@ -441,4 +441,38 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+    ''' <summary>The CDSL promoters master adds a client's promoter ISINs (its grid's rows go to the procedure as a file in the
+    ''' CDSL output folder, which the login takes from the cdslOutput variable), finds the client again with Browse and
+    ''' deletes its promoters.</summary>
+    <Fact>
+    Public Sub PromotersMasterAddsFindsAndDeletesAClientsPromoters()
+        Dim folder = Environment.GetEnvironmentVariable("cdslOutput")
+        Environment.SetEnvironmentVariable("cdslOutput", "/tmp/ccm/utl_file")
+        IO.Directory.CreateDirectory("/tmp/ccm/utl_file/cdsloutput")
+        IO.Directory.CreateDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput"))
+        Dim opened = OtherMastersTests.Opened("mnuCDSLPromotersMast", "frmCDSLPromotersDefMasters")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").Text = FirmDpId()
+            OtherMastersTests.Type(screen, "cTxtClientCode", "1234567800000011")
+            Dim isins As New DataTable
+            isins.Columns.Add("ISINCode")
+            isins.Columns.Add("ISINName")
+            isins.Rows.Add("INE002A01018", "RELIANCE IND")
+            isins.Rows.Add("INE467B01029", "TCS LTD")
+            OtherMastersTests.Member(screen, "GrConISINDetails").DataSource = isins
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal({"INE002A01018", "INE467B01029"}, OtherMastersTests.Rows("select cisincode from dpcdsl.tblpromoters where cclientboid = '1234567800000011' and nfirmnumber = 1 order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+
+            OtherMastersTests.Type(screen, "cTxtClientName", "")
+            Press(screen, "Browse", pick:="1234567800000011")
+            Assert.Equal("ANIL KAPOOR", OtherMastersTests.Member(screen, "cTxtClientName").Text)
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpcdsl.tblpromoters where cclientboid = '1234567800000011'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+            Environment.SetEnvironmentVariable("cdslOutput", folder)
+        End Try
+    End Sub
 End Class
