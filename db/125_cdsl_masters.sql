@@ -492,3 +492,61 @@ INSERT INTO dpcdsl.tblclientmaster (nfirmnumber, cclientboid, cclientname) VALUE
 INSERT INTO dpnsdl.tblclientmaster (nfirmnumber, cclientboid, cclientname) VALUES (1, '10000011', 'ANIL KAPOOR');
 INSERT INTO dpcdsl.tblisin (cisincode, cisinshortname) VALUES ('INE002A01018', 'RELIANCE IND'), ('INE467B01029', 'TCS LTD');
 INSERT INTO dpnsdl.tblisin (cisincode, cisinshortname) VALUES ('INE002A01018', 'RELIANCE IND'), ('INE467B01029', 'TCS LTD');
+
+-- Branch master (FrmCDSLBranchMaster, CDSL and NSDL): add ("I": the branch of a region in each firm of the "~"-joined
+-- list), change ("U") or delete ("D") a branch of the depository's tblbrmast; a branch with families stays. Its code check
+-- reads the branch codes of the back office from vw_brmast_<link> (bBrCode).
+CREATE FUNCTION zensatro.save_dp_branch(s text, icuact varchar, icfirmnumber varchar, icbranchcode varchar, icbranchname varchar,
+  icbranchaddress1 varchar, icbranchaddress2 varchar, icbranchaddress3 varchar, icbranchcity varchar, icbranchstate varchar,
+  icbranchcountry varchar, icbranchzip varchar, icbranchphone1 varchar, icbranchfax varchar, icbranchemail varchar, icrocode varchar)
+  RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF cardinality(firms) = 0 THEN RETURN '01ERRORFirm cannot be left blank'; END IF;
+  IF icuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblbrmast WHERE cbranchcode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING icbranchcode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Branch Code ' || icbranchcode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblbrmast (nfirmnumber, crocode, cbranchcode, cbranchname, cbranchaddress1, cbranchaddress2,
+      cbranchaddress3, cbranchcity, cbranchstate, cbranchcountry, cbranchzip, cbranchphone1, cbranchfax, cbranchemail)
+      SELECT f, $1, $2, $3, $4, $5, $6, $7, $8, $9, $10, $11, $12, $13 FROM unnest($14) f', s)
+      USING icrocode, icbranchcode, icbranchname, icbranchaddress1, icbranchaddress2, icbranchaddress3, icbranchcity, icbranchstate,
+        icbranchcountry, icbranchzip, icbranchphone1, icbranchfax, icbranchemail, firms;
+    RETURN '99~Record Saved Successfully';
+  ELSIF icuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblbrmast SET crocode = $2, cbranchname = $3, cbranchaddress1 = $4, cbranchaddress2 = $5, cbranchaddress3 = $6,
+      cbranchcity = $7, cbranchstate = $8, cbranchcountry = $9, cbranchzip = $10, cbranchphone1 = $11, cbranchfax = $12, cbranchemail = $13
+      WHERE cbranchcode = $1 AND nfirmnumber = ANY ($14)', s)
+      USING icbranchcode, icrocode, icbranchname, icbranchaddress1, icbranchaddress2, icbranchaddress3, icbranchcity, icbranchstate,
+        icbranchcountry, icbranchzip, icbranchphone1, icbranchfax, icbranchemail, firms;
+    RETURN '99~Record Updated Successfully';
+  ELSIF icuact = 'D' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblfamily WHERE cbranchcode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING icbranchcode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Branch Code ' || icbranchcode || ' has families.'; END IF;
+    EXECUTE format('DELETE FROM %I.tblbrmast WHERE cbranchcode = $1 AND nfirmnumber = ANY ($2)', s) USING icbranchcode, firms;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(icuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslbranch(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icbranchcode varchar,
+  IN icbranchname varchar, IN icbranchaddress1 varchar, IN icbranchaddress2 varchar, IN icbranchaddress3 varchar, IN icbranchcity varchar,
+  IN icbranchstate varchar, IN icbranchcountry varchar, IN icbranchzip varchar, IN icbranchphone1 varchar, IN icbranchfax varchar,
+  IN icbranchemail varchar, IN icrocode varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_branch('dpcdsl', icuact, icfirmnumber, icbranchcode, icbranchname, icbranchaddress1, icbranchaddress2,
+    icbranchaddress3, icbranchcity, icbranchstate, icbranchcountry, icbranchzip, icbranchphone1, icbranchfax, icbranchemail, icrocode);
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlbranch(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icbranchcode varchar,
+  IN icbranchname varchar, IN icbranchaddress1 varchar, IN icbranchaddress2 varchar, IN icbranchaddress3 varchar, IN icbranchcity varchar,
+  IN icbranchstate varchar, IN icbranchcountry varchar, IN icbranchzip varchar, IN icbranchphone1 varchar, IN icbranchfax varchar,
+  IN icbranchemail varchar, IN icrocode varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_branch('dpnsdl', icuact, icfirmnumber, icbranchcode, icbranchname, icbranchaddress1, icbranchaddress2,
+    icbranchaddress3, icbranchcity, icbranchstate, icbranchcountry, icbranchzip, icbranchphone1, icbranchfax, icbranchemail, icrocode);
+END $$;
+CREATE VIEW zensatro.vw_brmast_cmcdsllink AS SELECT nfirmnumber AS bfirmno, cbranchcode AS bbrcode FROM dpcdsl.tblbrmast;
+CREATE VIEW zensatro.vw_brmast_cmnsdllink AS SELECT nfirmnumber AS bfirmno, cbranchcode AS bbrcode FROM dpnsdl.tblbrmast;

@@ -51,7 +51,7 @@ Partial Public Class FrmCDSLBranchMaster
         Dim loBrowse As New FrmCommonBrowse
         With loBrowse
             .pcBrowFormCap = "Browse : " & Me.Text
-            .pcBrowQuery = GetDisplayQuery() & " order by BranchCode"
+            .pcBrowQuery = GetDisplayQuery() & " order by ""BranchCode"""
             .mbmultivalue = True
             .ShowDialog(Me)
             If .pcBrowRetString Is Nothing Then Exit Sub
@@ -146,7 +146,9 @@ Partial Public Class FrmCDSLBranchMaster
     ''' <summary>The queries come plain here, not encrypted for a seat licence.</summary>
     Private ReadOnly mLicType As LicenseType = LicenseType.server
     Private rnd_str As Single
-    Private Const DB_LINK_DEFAULT As String = "cmcdsllink"
+    ''' <summary>The other program's default link (its helper's "DB_LINK_CDSL"), which no link of this program is: the code
+    ''' check reads the branch codes of zensatro.vw_brmast_&lt;link&gt;.</summary>
+    Private Const DB_LINK_DEFAULT As String = "DB_LINK_CDSL"
     Private Const DB_SCHEMA As String = "zensatro"
     Private Const DOT As String = "."
     Private Const FRM_CDSL_BRANCH As String = "frmcdslbranchmaster"
@@ -390,4 +392,12 @@ Partial Public Class FrmCDSLSubFamily
         End Function
     End Class
     Private ReadOnly moDBEngg As New DbEngine
+End Class
+
+Partial Public Class FrmCDSLBranchMaster
+    ''' <summary>The navigator's branch codes (the helper's FillDNFillDisplay_Helper), which the record display and
+    ''' Browse find a branch in.</summary>
+    Public Overrides Sub FillDNFillDisplay()
+        FillDNFillDisplay(moMainClass.FillDNFillDisplay_Helper(), {"BranchCode"}, chkCboEditFirmNo)
+    End Sub
 End Class

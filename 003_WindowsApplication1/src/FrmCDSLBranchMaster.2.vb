@@ -33,7 +33,7 @@ Partial Public Class FrmCDSLBranchMaster
             If moDataTable.Rows.Count > 0 Then
                 ' Single quotes are doubled so a code such as O'K stays inside the literal as
                 ' 'O''K'.
-                lcSql = lcSql & " where bBrCode = '" & moDataTable.Rows(Lnstr)("bBrCode").ToString().Replace("'", "''") & "'"
+                lcSql = lcSql & " where cBranchcode = '" & moDataTable.Rows(Lnstr)("BranchCode").ToString().Replace("'", "''") & "'"
             End If
 
             If mLicType = LicenseType.seat Then
@@ -57,35 +57,35 @@ Partial Public Class FrmCDSLBranchMaster
                     ' String.Equals is case-sensitive and ignores Option Compare Text, so the firm
                     ' number must match exactly. If nothing matches, row 0 is used.
                     Dim result = From r In loDt.Rows().Cast(Of Object)()
-                                 Where r("bFirmNo") IsNot Nothing AndAlso r("bFirmNo").Equals(pFirmNo)
+                                 Where r("FirmNumber") IsNot Nothing AndAlso r("FirmNumber").Equals(pFirmNo)
                                  Select r
                     Dim lstBool = result.ToList()
                     If lstBool.Count > 0 Then
                         liFirmRowIndex = loDt.Rows.IndexOf(CType(lstBool(0), DataRow))
                     End If
                 End If
-                ctxtBranchCode.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrCode"))
-                ctxtBranchName.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrName"))
-                ctxtAdd1.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrA1"))
-                ctxtAdd2.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrA2"))
-                ctxtAdd3.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrA3"))
-                ntxtTelNo.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrTel"))
-                ntxtFaxNo.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrFax"))
-                ctxtEmailId.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bEMAIL"))
-                moBranchAddress.TxtEditCity.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrCity"))
-                ntxtPinCode.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrPincode"))
-                moBranchAddress.TxtEditState.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrState"))
-                moBranchAddress.TxtEditCountry.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bBrCountry"))
-                FillAndSetDpDetails(loDt.Rows(liFirmRowIndex).Item("bDPid"))
+                ctxtBranchCode.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("BranchCode"))
+                ctxtBranchName.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("BranchName"))
+                ctxtAdd1.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("Address1"))
+                ctxtAdd2.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("Address2"))
+                ctxtAdd3.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("Address3"))
+                ntxtTelNo.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("TelNo"))
+                ntxtFaxNo.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("FaxNo"))
+                ctxtEmailId.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("EmailId"))
+                moBranchAddress.TxtEditCity.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("City"))
+                ntxtPinCode.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("PinCode"))
+                moBranchAddress.TxtEditState.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("State"))
+                moBranchAddress.TxtEditCountry.Text = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("Country"))
+                FillAndSetDpDetails(loDt.Rows(liFirmRowIndex).Item(GetProperValue("", "Dp Id", "DpId")))
                 ' setFirmData resets leRegionCode, so the region code must be assigned after this
                 ' call and not before it.
                 setFirmData(chkCboEditFirmNo.EditValue)
-                leRegionCode.EditValue = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("bRegionCD"))
+                leRegionCode.EditValue = GetStringValue(Of String)(loDt.Rows(liFirmRowIndex).Item("RegionCode"))
                 SetSelect(loDt, grVwFirmDetails)
                 If pFirmNo IsNot Nothing Then
                     FocusProperRow(pFirmNo, grVwFirmDetails)
                 End If
-                FocusProperRow_GrvAlldata("bBrCode", ctxtBranchCode.Text, pFirmNo, Nothing, Nothing)
+                FocusProperRow_GrvAlldata("BranchCode", ctxtBranchCode.Text, pFirmNo, Nothing, Nothing)
                 ' The navigator position is set last, after the grid focus has been moved.
                 mnuBarAutomate.DNFillDisplay.Position = Lnstr
             Catch ex As Exception

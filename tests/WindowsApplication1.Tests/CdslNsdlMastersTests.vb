@@ -475,4 +475,43 @@ Partial Public Class CdslNsdlMastersTests
             Environment.SetEnvironmentVariable("cdslOutput", folder)
         End Try
     End Sub
+    ''' <summary>The branch master (CDSL and NSDL) adds a branch of a region of the firm, finds it again with Browse and deletes
+    ''' it, in the depository's own table. Its region look-up lists TORVEDOR's hidden getCDSLBranchMaster (7 and 8), so the
+    ''' test gives it the firm's region as that list would.</summary>
+    <Theory>
+    <InlineData("mnuCDSLBranch", "dpcdsl", "ndpid")>
+    <InlineData("mnunsdlbranch", "dpnsdl", "cdpid")>
+    Public Sub BranchMasterAddsFindsAndDeletesABranch(item As String, schema As String, dpId As String)
+        Dim opened = OtherMastersTests.Opened(item, "FrmCDSLBranchMaster")
+        OtherMastersTests.Rows("insert into " & schema & ".tblromast (nfirmnumber, czocode, crocode, croname) values (1, 'ZB', 'RB1', 'Andheri Region')")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Dim regions As New DataTable
+            regions.Columns.Add("RegionCode")
+            regions.Columns.Add("LT_Description")
+            regions.Rows.Add("RB1", "Andheri Region")
+            OtherMastersTests.Member(screen, "leRegionCode").Properties.DataSource = regions
+            OtherMastersTests.Member(screen, "leRegionCode").EditValue = "RB1"
+            OtherMastersTests.Type(screen, "ctxtBranchCode", "BR1")
+            OtherMastersTests.Type(screen, "ctxtBranchName", "Andheri Branch")
+            OtherMastersTests.Type(screen, "ctxtAdd1", "SV Road")
+            OtherMastersTests.Member(screen, "moLocCombo").TxtEditCity.Text = "Mumbai"
+            OtherMastersTests.Type(screen, "ntxtPinCode", "400058")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblbrmast where cbranchcode = 'BR1' and crocode = 'RB1' and cbranchcity = 'Mumbai' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtBranchName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Andheri Branch", OtherMastersTests.Member(screen, "ctxtBranchName").Text)
+            Assert.Equal("SV Road", OtherMastersTests.Member(screen, "ctxtAdd1").Text)
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from " & schema & ".tblbrmast where cbranchcode = 'BR1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+            OtherMastersTests.Rows("delete from " & schema & ".tblbrmast where cbranchcode = 'BR1'")
+            OtherMastersTests.Rows("delete from " & schema & ".tblromast where crocode = 'RB1'")
+        End Try
+    End Sub
 End Class
