@@ -455,3 +455,98 @@ BEGIN
     iccouriercity, iccourierstate, iccouriercountry, iccourierzip, iccourierphone1, iccourierphone2, iccourierfax, iccourieremail,
     iccouriercontactpersonname, iccouriercontactpersondesg, icuact);
 END $$;
+
+-- Promoters master (frmCDSLPromotersDefMasters): a client's promoter ISINs from the screen's file (ISIN code, name a
+-- line) in the depository's output directory, the last part of icfiledirectory ("D:\CDSLOUTPUT"); add ("I"), change
+-- ("U": the client's ISINs again from the file) or delete ("D"). The screen passes the fixed firm 2: a firm of no
+-- company stands for the client's own. The screen shows the result from its third character.
+CREATE VIEW dpnsdl.dba_directories AS
+  SELECT 'NSDLOUTPUT'::varchar AS directory_name, 'SYS'::varchar AS owner, '/tmp/ccm/utl_file/nsdloutput'::varchar AS directory_path;
+CREATE PROCEDURE zensatro.sp_cdslpromotersmaster(OUT oresult varchar, IN infirmnumber numeric, IN iuact varchar, IN icclientid varchar,
+  IN icparam varchar, IN icfilename varchar, IN icfiledirectory varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  s text := CASE WHEN icparam = 'NSDL' THEN 'dpnsdl' ELSE 'dpcdsl' END;
+  dir varchar := upper(regexp_replace(coalesce(icfiledirectory, ''), '^.*[\\/]', ''));
+  folder varchar;
+  firm numeric;
+  n integer;
+BEGIN
+  EXECUTE format('SELECT directory_path FROM %I.dba_directories WHERE directory_name = $1', s) INTO folder USING dir;
+  EXECUTE format('SELECT coalesce((SELECT nfirmnumber FROM %I.tblcompany WHERE nfirmnumber = $1),
+    (SELECT min(nfirmnumber) FROM %I.tblclientmaster WHERE cclientboid = $2))', s, s) INTO firm USING infirmnumber, icclientid;
+  IF firm IS NULL THEN oresult := '01Client ' || coalesce(icclientid, '') || ' is not in the client master.'; RETURN; END IF;
+  IF iuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblpromoters WHERE nfirmnumber = $1 AND cclientboid = $2', s) INTO n USING firm, icclientid;
+    IF n > 0 THEN oresult := '01Promoters of client ' || icclientid || ' already exist.'; RETURN; END IF;
+  END IF;
+  EXECUTE format('DELETE FROM %I.tblpromoters WHERE nfirmnumber = $1 AND cclientboid = $2', s) USING firm, icclientid;
+  IF iuact = 'D' THEN oresult := '99Record Deleted Successfully'; RETURN; END IF;
+  EXECUTE format('INSERT INTO %I.tblpromoters (nfirmnumber, cclientboid, cisincode)
+    SELECT DISTINCT $1, $2, trim(l[1]) FROM zensatro.read_import_file($3, $4) AS l WHERE nullif(trim(l[1]), '''') IS NOT NULL', s)
+    USING firm, icclientid, folder, icfilename;
+  oresult := CASE WHEN iuact = 'U' THEN '99Record Updated Successfully' ELSE '99Record Saved Successfully' END;
+END $$;
+-- A client of the firm and ISINs in each back office, for the promoters master.
+INSERT INTO dpcdsl.tblclientmaster (nfirmnumber, cclientboid, cclientname) VALUES (1, '1234567800000011', 'ANIL KAPOOR');
+INSERT INTO dpnsdl.tblclientmaster (nfirmnumber, cclientboid, cclientname) VALUES (1, '10000011', 'ANIL KAPOOR');
+INSERT INTO dpcdsl.tblisin (cisincode, cisinshortname) VALUES ('INE002A01018', 'RELIANCE IND'), ('INE467B01029', 'TCS LTD');
+INSERT INTO dpnsdl.tblisin (cisincode, cisinshortname) VALUES ('INE002A01018', 'RELIANCE IND'), ('INE467B01029', 'TCS LTD');
+
+-- Branch master (FrmCDSLBranchMaster, CDSL and NSDL): add ("I": the branch of a region in each firm of the "~"-joined
+-- list), change ("U") or delete ("D") a branch of the depository's tblbrmast; a branch with families stays. Its code check
+-- reads the branch codes of the back office from vw_brmast_<link> (bBrCode).
+CREATE FUNCTION zensatro.save_dp_branch(s text, icuact varchar, icfirmnumber varchar, icbranchcode varchar, icbranchname varchar,
+  icbranchaddress1 varchar, icbranchaddress2 varchar, icbranchaddress3 varchar, icbranchcity varchar, icbranchstate varchar,
+  icbranchcountry varchar, icbranchzip varchar, icbranchphone1 varchar, icbranchfax varchar, icbranchemail varchar, icrocode varchar)
+  RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF cardinality(firms) = 0 THEN RETURN '01ERRORFirm cannot be left blank'; END IF;
+  IF icuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblbrmast WHERE cbranchcode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING icbranchcode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Branch Code ' || icbranchcode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblbrmast (nfirmnumber, crocode, cbranchcode, cbranchname, cbranchaddress1, cbranchaddress2,
+      cbranchaddress3, cbranchcity, cbranchstate, cbranchcountry, cbranchzip, cbranchphone1, cbranchfax, cbranchemail)
+      SELECT f, $1, $2, $3, $4, $5, $6, $7, $8, $9, $10, $11, $12, $13 FROM unnest($14) f', s)
+      USING icrocode, icbranchcode, icbranchname, icbranchaddress1, icbranchaddress2, icbranchaddress3, icbranchcity, icbranchstate,
+        icbranchcountry, icbranchzip, icbranchphone1, icbranchfax, icbranchemail, firms;
+    RETURN '99~Record Saved Successfully';
+  ELSIF icuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblbrmast SET crocode = $2, cbranchname = $3, cbranchaddress1 = $4, cbranchaddress2 = $5, cbranchaddress3 = $6,
+      cbranchcity = $7, cbranchstate = $8, cbranchcountry = $9, cbranchzip = $10, cbranchphone1 = $11, cbranchfax = $12, cbranchemail = $13
+      WHERE cbranchcode = $1 AND nfirmnumber = ANY ($14)', s)
+      USING icbranchcode, icrocode, icbranchname, icbranchaddress1, icbranchaddress2, icbranchaddress3, icbranchcity, icbranchstate,
+        icbranchcountry, icbranchzip, icbranchphone1, icbranchfax, icbranchemail, firms;
+    RETURN '99~Record Updated Successfully';
+  ELSIF icuact = 'D' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblfamily WHERE cbranchcode = $1 AND nfirmnumber = ANY ($2)', s) INTO n USING icbranchcode, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Branch Code ' || icbranchcode || ' has families.'; END IF;
+    EXECUTE format('DELETE FROM %I.tblbrmast WHERE cbranchcode = $1 AND nfirmnumber = ANY ($2)', s) USING icbranchcode, firms;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(icuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslbranch(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icbranchcode varchar,
+  IN icbranchname varchar, IN icbranchaddress1 varchar, IN icbranchaddress2 varchar, IN icbranchaddress3 varchar, IN icbranchcity varchar,
+  IN icbranchstate varchar, IN icbranchcountry varchar, IN icbranchzip varchar, IN icbranchphone1 varchar, IN icbranchfax varchar,
+  IN icbranchemail varchar, IN icrocode varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_branch('dpcdsl', icuact, icfirmnumber, icbranchcode, icbranchname, icbranchaddress1, icbranchaddress2,
+    icbranchaddress3, icbranchcity, icbranchstate, icbranchcountry, icbranchzip, icbranchphone1, icbranchfax, icbranchemail, icrocode);
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlbranch(OUT oresult varchar, IN icuact varchar, IN icfirmnumber varchar, IN icbranchcode varchar,
+  IN icbranchname varchar, IN icbranchaddress1 varchar, IN icbranchaddress2 varchar, IN icbranchaddress3 varchar, IN icbranchcity varchar,
+  IN icbranchstate varchar, IN icbranchcountry varchar, IN icbranchzip varchar, IN icbranchphone1 varchar, IN icbranchfax varchar,
+  IN icbranchemail varchar, IN icrocode varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_branch('dpnsdl', icuact, icfirmnumber, icbranchcode, icbranchname, icbranchaddress1, icbranchaddress2,
+    icbranchaddress3, icbranchcity, icbranchstate, icbranchcountry, icbranchzip, icbranchphone1, icbranchfax, icbranchemail, icrocode);
+END $$;
+CREATE VIEW zensatro.vw_brmast_cmcdsllink AS SELECT nfirmnumber AS bfirmno, cbranchcode AS bbrcode FROM dpcdsl.tblbrmast;
+CREATE VIEW zensatro.vw_brmast_cmnsdllink AS SELECT nfirmnumber AS bfirmno, cbranchcode AS bbrcode FROM dpnsdl.tblbrmast;

@@ -52,6 +52,29 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
+    ''' <summary>The voucher series master opens from its CDSL and NSDL items; its series list comes from TORVEDOR's hidden
+    ''' strings (getCDSLVoucherSeriesMast), so it opens with the program's error on that query.</summary>
+    <Theory>
+    <InlineData("mnuCDSLVoucherSeries")>
+    <InlineData("mnuNSDLVoucherSeries")>
+    Public Sub VoucherSeriesMasterOpensWithItsListQueryError(item As String)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
+        Try
+            Dim shown = OtherMastersTests.Doing(Sub() button.PerformClick())
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmCDSLVoucherSeriesMast" AndAlso Not f.IsDisposed)
+            Assert.True(screen.Visible)
+            Assert.False(button.Enabled)
+            Assert.NotEmpty(shown)
+            Assert.All(shown, Sub(m) Assert.Contains("Method : LD_DataTable", m))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            button.Enabled = True
+        End Try
+    End Sub
+
     ''' <summary>Clicks the screen's toolbar button of that name (its menu bar, mnuBarAutomate, as LD_ToolBar names each
     ''' button by its caption) and answers what it shows as OtherMastersTests.Doing does.</summary>
     Friend Shared Function Press(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
@@ -416,6 +439,79 @@ Partial Public Class CdslNsdlMastersTests
             Assert.Equal(1L, Count("select count(*) from " & schema & ".tblcourier c join " & schema & ".tblcourierdtl d on d.ccouriercode = c.ccouriercode where c.ccouriercode = 'CR1' and c.ccouriername = 'Blue Dart' and d.ccouriercontactpersonname = 'R Iyer'"))
         Finally
             OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+    ''' <summary>The CDSL promoters master adds a client's promoter ISINs (its grid's rows go to the procedure as a file in the
+    ''' CDSL output folder, which the login takes from the cdslOutput variable), finds the client again with Browse and
+    ''' deletes its promoters.</summary>
+    <Fact>
+    Public Sub PromotersMasterAddsFindsAndDeletesAClientsPromoters()
+        Dim folder = Environment.GetEnvironmentVariable("cdslOutput")
+        Environment.SetEnvironmentVariable("cdslOutput", "/tmp/ccm/utl_file")
+        IO.Directory.CreateDirectory("/tmp/ccm/utl_file/cdsloutput")
+        IO.Directory.CreateDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput"))
+        Dim opened = OtherMastersTests.Opened("mnuCDSLPromotersMast", "frmCDSLPromotersDefMasters")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").Text = FirmDpId()
+            OtherMastersTests.Type(screen, "cTxtClientCode", "1234567800000011")
+            Dim isins As New DataTable
+            isins.Columns.Add("ISINCode")
+            isins.Columns.Add("ISINName")
+            isins.Rows.Add("INE002A01018", "RELIANCE IND")
+            isins.Rows.Add("INE467B01029", "TCS LTD")
+            OtherMastersTests.Member(screen, "GrConISINDetails").DataSource = isins
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal({"INE002A01018", "INE467B01029"}, OtherMastersTests.Rows("select cisincode from dpcdsl.tblpromoters where cclientboid = '1234567800000011' and nfirmnumber = 1 order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+
+            OtherMastersTests.Type(screen, "cTxtClientName", "")
+            Press(screen, "Browse", pick:="1234567800000011")
+            Assert.Equal("ANIL KAPOOR", OtherMastersTests.Member(screen, "cTxtClientName").Text)
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from dpcdsl.tblpromoters where cclientboid = '1234567800000011'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+            Environment.SetEnvironmentVariable("cdslOutput", folder)
+        End Try
+    End Sub
+    ''' <summary>The branch master (CDSL and NSDL) adds a branch of a region of the firm, finds it again with Browse and deletes
+    ''' it, in the depository's own table. Its region look-up lists TORVEDOR's hidden getCDSLBranchMaster (7 and 8), so the
+    ''' test gives it the firm's region as that list would.</summary>
+    <Theory>
+    <InlineData("mnuCDSLBranch", "dpcdsl", "ndpid")>
+    <InlineData("mnunsdlbranch", "dpnsdl", "cdpid")>
+    Public Sub BranchMasterAddsFindsAndDeletesABranch(item As String, schema As String, dpId As String)
+        Dim opened = OtherMastersTests.Opened(item, "FrmCDSLBranchMaster")
+        OtherMastersTests.Rows("insert into " & schema & ".tblromast (nfirmnumber, czocode, crocode, croname) values (1, 'ZB', 'RB1', 'Andheri Region')")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            Dim regions As New DataTable
+            regions.Columns.Add("RegionCode")
+            regions.Columns.Add("LT_Description")
+            regions.Rows.Add("RB1", "Andheri Region")
+            OtherMastersTests.Member(screen, "leRegionCode").Properties.DataSource = regions
+            OtherMastersTests.Member(screen, "leRegionCode").EditValue = "RB1"
+            OtherMastersTests.Type(screen, "ctxtBranchCode", "BR1")
+            OtherMastersTests.Type(screen, "ctxtBranchName", "Andheri Branch")
+            OtherMastersTests.Type(screen, "ctxtAdd1", "SV Road")
+            OtherMastersTests.Member(screen, "moLocCombo").TxtEditCity.Text = "Mumbai"
+            OtherMastersTests.Type(screen, "ntxtPinCode", "400058")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblbrmast where cbranchcode = 'BR1' and crocode = 'RB1' and cbranchcity = 'Mumbai' and nfirmnumber = 1"))
+
+            OtherMastersTests.Type(screen, "ctxtBranchName", "")
+            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("Andheri Branch", OtherMastersTests.Member(screen, "ctxtBranchName").Text)
+            Assert.Equal("SV Road", OtherMastersTests.Member(screen, "ctxtAdd1").Text)
+            Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
+            Assert.Equal(0L, Count("select count(*) from " & schema & ".tblbrmast where cbranchcode = 'BR1'"))
+        Finally
+            OtherMastersTests.Leave(opened)
+            OtherMastersTests.Rows("delete from " & schema & ".tblbrmast where cbranchcode = 'BR1'")
+            OtherMastersTests.Rows("delete from " & schema & ".tblromast where crocode = 'RB1'")
         End Try
     End Sub
 End Class
