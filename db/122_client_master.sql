@@ -114,6 +114,15 @@ CREATE TABLE zensatro.tblclmultifirm (ncommonclientnumber numeric, cfirmname var
 -- fields: exchange, book type, brokerage or charge code, valid upto, group code.
 CREATE TABLE zensatro.tblldclbrokcharges (ncommonclientnumber numeric, ckind varchar(1), cexchcode varchar(20),
     cbooktype varchar(20), brokcode varchar(20), dvalidupto date, cgroupcode varchar(20));
+-- The L&D tab's bank and DP grids are kept under the client's firm in the client tables the reports and the
+-- modification screens read (tblldclbankdetails, tblldcldpdetails: db/127 and db/129 define them), its exchange
+-- related settings and exchange base grids under the columns the form's empty grids take (FrmClientMaster_New.84).
+CREATE TABLE zensatro.tblldclexchsettings (ncommonclientnumber numeric, exchange varchar(20), exchsubbrokercode varchar(20),
+    exchsubbrokername varchar(100), refisproclient varchar(1), refbank varchar(100), refbankbrandnm varchar(100),
+    refbankacct varchar(30), refexposure varchar(20), refobctm varchar(20), refamount varchar(20));
+CREATE TABLE zensatro.tblldclexchbase (ncommonclientnumber numeric, exchange varchar(20), exchsegment varchar(40),
+    basesubbrokercode varchar(20), basesubbrokername varchar(100), basestartdate date, baseaadharlinking varchar(1),
+    baseclientid varchar(20));
 
 -- New adds a client under the next common client number, unless its code is another client's; Mod changes the
 -- client of that code. Answers "99" and a message when done, else "01" and the refusal.
@@ -123,7 +132,8 @@ CREATE PROCEDURE zensatro.sp_saveclientmaster(OUT oresult varchar, icmode varcha
     ictaxpayerid varchar, icfirmnumber varchar, icbranchcode varchar, icfamilycode varchar,
     icowncode varchar, icterminalid varchar, iccdslbranch varchar, iccdslboid varchar, icnsdlbranch varchar,
     icuser varchar, icsegments varchar, icbrokerage varchar, icfirms varchar, icdelivery varchar,
-    icturnover varchar, icextra varchar, iccarryforward varchar)
+    icturnover varchar, icextra varchar, iccarryforward varchar, icbanks varchar, icdps varchar,
+    icexchsettings varchar, icexchbase varchar)
 LANGUAGE plpgsql SECURITY DEFINER AS $$
 DECLARE
   n numeric;
@@ -170,6 +180,24 @@ BEGIN
            nullif(split_part(r, E'\t', 4), '')::date, split_part(r, E'\t', 5)
     FROM (VALUES ('D', icdelivery), ('T', icturnover), ('E', icextra), ('C', iccarryforward)) g(k, rs),
          unnest(string_to_array(g.rs, E'\n')) r WHERE replace(r, E'\t', '') <> '';
+  DELETE FROM zensatro.tblldclbankdetails WHERE ncommonclientnumber = n;
+  INSERT INTO zensatro.tblldclbankdetails (ncommonclientnumber, cfirmnumber, cbankcode, cbankname, cbankaccountnumber,
+      nbankaccounttype, cifsccode, cbankmicrcode, crtgsname, cpoagiven, nproductcode, cdefaultmode)
+    SELECT n, icfirmnumber, c[1], c[2], c[3], nullif(c[4], '')::integer, c[5], c[6], c[7], c[8], nullif(c[9], '')::numeric, c[10]
+    FROM unnest(string_to_array(icbanks, E'\n')) r, string_to_array(r, E'\t') c WHERE replace(r, E'\t', '') <> '';
+  DELETE FROM zensatro.tblldcldpdetails WHERE ncommonclientnumber = n;
+  INSERT INTO zensatro.tblldcldpdetails (ncommonclientnumber, cfirmnumber, cdpcode, cdpid, cbenificiaryaccount, cexchangecode,
+      cbenaccount, cpoagiven, crestrict, nproductioncode, cmarginbenifit, cdefault)
+    SELECT n, icfirmnumber, c[1], c[2], c[3], c[4], c[5], c[6], c[7], nullif(c[8], '')::numeric, c[9], c[10]
+    FROM unnest(string_to_array(icdps, E'\n')) r, string_to_array(r, E'\t') c WHERE replace(r, E'\t', '') <> '';
+  DELETE FROM zensatro.tblldclexchsettings WHERE ncommonclientnumber = n;
+  INSERT INTO zensatro.tblldclexchsettings
+    SELECT n, c[1], c[2], c[3], c[4], c[5], c[6], c[7], c[8], c[9], c[10]
+    FROM unnest(string_to_array(icexchsettings, E'\n')) r, string_to_array(r, E'\t') c WHERE replace(r, E'\t', '') <> '';
+  DELETE FROM zensatro.tblldclexchbase WHERE ncommonclientnumber = n;
+  INSERT INTO zensatro.tblldclexchbase
+    SELECT n, c[1], c[2], c[3], c[4], nullif(c[5], '')::date, c[6], c[7]
+    FROM unnest(string_to_array(icexchbase, E'\n')) r, string_to_array(r, E'\t') c WHERE replace(r, E'\t', '') <> '';
   oresult := '99Client ' || icclientcode || ' Saved Successfully';
 END $$;
 
@@ -188,6 +216,10 @@ BEGIN
   DELETE FROM zensatro.tblldclbrokerage WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblclmultifirm WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblldclbrokcharges WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblldclbankdetails WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblldcldpdetails WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblldclexchsettings WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblldclexchbase WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblclmast WHERE ncommonclientnumber = n;
   oresult := '99Client ' || icclientcode || ' Deleted Successfully';
 END $$;
@@ -241,5 +273,30 @@ BEGIN
       FROM zensatro.tblldclbrokcharges c JOIN zensatro.tblclmast m ON m.ncommonclientnumber = c.ncommonclientnumber
       WHERE m.cclientcode = %L AND c.ckind = %L ORDER BY c.ctid', t, icclientcode, k);
   END LOOP;
+  DROP TABLE IF EXISTS tt_clientbank, tt_clientdp, tt_clientexchsettings, tt_clientexchbase;
+  CREATE TEMP TABLE tt_clientbank ON COMMIT DROP AS
+    SELECT b.cbankcode AS "CBANKCODE", b.cbankname AS "CBANKNAME", b.cbankaccountnumber AS "CBANKACCOUNTNUMBER",
+           b.nbankaccounttype AS "NBANKACCOUNTTYPE", b.cifsccode AS "CIFSCCODE", b.cbankmicrcode AS "CBANKMICRCODE",
+           b.crtgsname AS "CRTGSNAME", b.cpoagiven AS "CPOAGIVEN", b.nproductcode AS "NPRODUCTCODE", b.cdefaultmode AS "CDEFAULTMODE"
+    FROM zensatro.tblldclbankdetails b JOIN zensatro.tblclmast m ON m.ncommonclientnumber = b.ncommonclientnumber
+    WHERE m.cclientcode = icclientcode ORDER BY b.ctid;
+  CREATE TEMP TABLE tt_clientdp ON COMMIT DROP AS
+    SELECT d.cdpcode AS "CDPCODE", d.cdpid AS "CDPID", d.cbenificiaryaccount AS "CBENIFICIARYACCOUNT",
+           d.cexchangecode AS "CEXCHANGECODE", d.cbenaccount AS "CBENACCOUNT", d.cpoagiven AS "CPOAGIVEN",
+           d.crestrict AS "CRESTRICT", d.nproductioncode AS "NPRODUCTIONCODE", d.cmarginbenifit AS "CMARGINBENIFIT", d.cdefault AS "CDEFAULT"
+    FROM zensatro.tblldcldpdetails d JOIN zensatro.tblclmast m ON m.ncommonclientnumber = d.ncommonclientnumber
+    WHERE m.cclientcode = icclientcode ORDER BY d.ctid;
+  CREATE TEMP TABLE tt_clientexchsettings ON COMMIT DROP AS
+    SELECT e.exchange AS "EXCHANGE", e.exchsubbrokercode AS "ExchSubBrokerCode", e.exchsubbrokername AS "ExchSubBrokerName",
+           e.refisproclient AS "REFIsProClient", e.refbank AS "REFBank", e.refbankbrandnm AS "REFBankBrandNm",
+           e.refbankacct AS "REFBankAcct", e.refexposure AS "REFExposure", e.refobctm AS "REFOBCtm", e.refamount AS "REFAmount"
+    FROM zensatro.tblldclexchsettings e JOIN zensatro.tblclmast m ON m.ncommonclientnumber = e.ncommonclientnumber
+    WHERE m.cclientcode = icclientcode ORDER BY e.ctid;
+  CREATE TEMP TABLE tt_clientexchbase ON COMMIT DROP AS
+    SELECT e.exchange AS "EXCHANGE", e.exchsegment AS "ExchSegment", e.basesubbrokercode AS "BaseSubBrokerCode",
+           e.basesubbrokername AS "BaseSubBrokerName", e.basestartdate AS "BaseStartDate",
+           e.baseaadharlinking AS "BaseAadharLinking", e.baseclientid AS "BaseClientID"
+    FROM zensatro.tblldclexchbase e JOIN zensatro.tblclmast m ON m.ncommonclientnumber = e.ncommonclientnumber
+    WHERE m.cclientcode = icclientcode ORDER BY e.ctid;
   oresult := '99';
 END $$;

@@ -194,7 +194,7 @@ Public Class ClientMasterTests
     Private Shared Sub DeleteTestClients()
         LogIn()
         Dim execute = Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
-        For Each table In {"tblcldetails", "tblldcldetails", "tblcdslcldetails", "tblnsdlcldetails", "tblclmast"}
+        For Each table In {"tblcldetails", "tblldcldetails", "tblcdslcldetails", "tblnsdlcldetails", "tblldclbankdetails", "tblldcldpdetails", "tblclmast"}
             execute.Invoke(Nothing, {"delete from " & table & " where ncommonclientnumber in (select ncommonclientnumber from tblclmast where cclientcode like 'T22%')"})
         Next
     End Sub
@@ -232,6 +232,55 @@ Public Class ClientMasterTests
             ' Escape leaves the client and empties its grids.
             Press(screen, Keys.Escape)
             Assert.Empty(Rows(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME"))
+        Finally
+            Close(screen, menu)
+            DeleteTestClients()
+        End Try
+    End Sub
+
+    ''' <summary>A new client's bank accounts and DP account on the L&amp;D tab (Ctrl+N, Ctrl+S) are kept under its firm in
+    ''' the client tables the reports read, and found again with the client (Ctrl+E).</summary>
+    <Fact>
+    Public Sub NewClientKeepsItsBankAndDpAccounts()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            Press(screen, Keys.Control Or Keys.N)
+            Member(Of Control)(screen, "ctxtClientCode").Text = "T22BNK"
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrLDDetails", "leldfirmname").EditValue = "F22"
+            AddRow(screen, "loUsrLDDetails", "grVwldbankdetails", "CBANKCODE", "SBI", "CBANKACCOUNTNUMBER", "30010022", "NBANKACCOUNTTYPE", "1", "CIFSCCODE", "SBIN0000022", "CDEFAULTMODE", "NEFT")
+            AddRow(screen, "loUsrLDDetails", "grVwldbankdetails", "CBANKCODE", "CNRB", "CBANKACCOUNTNUMBER", "11220022", "CPOAGIVEN", "N")
+            AddRow(screen, "loUsrLDDetails", "grVwdpdetails", "CDPCODE", "CDSL", "CDPID", "12033500", "CBENIFICIARYACCOUNT", "1203350000000022", "CDEFAULT", "Y")
+            Assert.Equal({"Client T22BNK Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            Press(screen, Keys.Control Or Keys.E, "T22BNK")
+            Assert.Equal({"SBI/30010022/1/SBIN0000022/NEFT", "CNRB/11220022///"}, Rows(screen, "loUsrLDDetails", "grVwldbankdetails", "CBANKCODE", "CBANKACCOUNTNUMBER", "NBANKACCOUNTTYPE", "CIFSCCODE", "CDEFAULTMODE"))
+            Assert.Equal({"CDSL/12033500/1203350000000022/Y"}, Rows(screen, "loUsrLDDetails", "grVwdpdetails", "CDPCODE", "CDPID", "CBENIFICIARYACCOUNT", "CDEFAULT"))
+        Finally
+            Close(screen, menu)
+            DeleteTestClients()
+        End Try
+    End Sub
+
+    ''' <summary>A found client's exchange related settings and exchange base rows on the L&amp;D tab, entered on Edit
+    ''' (Ctrl+E, Ctrl+S), are kept and shown again with the client.</summary>
+    <Fact>
+    Public Sub EditedClientKeepsItsExchangeSettings()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            EnterNewClient(screen, "T22EXS")
+            Press(screen, Keys.Control Or Keys.E, "T22EXS")
+            AddRow(screen, "loUsrLDDetails", "grVwldexchsettings", "EXCHANGE", "NSE", "ExchSubBrokerCode", "SB22", "REFIsProClient", "N")
+            AddRow(screen, "loUsrLDDetails", "grVwldexchbase", "EXCHANGE", "BSE", "ExchSegment", "CAPITAL", "BaseStartDate", "2025-04-01", "BaseClientID", "T22EXS")
+            Assert.Equal({"Client T22EXS Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            Press(screen, Keys.Control Or Keys.E, "T22EXS")
+            Assert.Equal({"NSE/SB22/N"}, Rows(screen, "loUsrLDDetails", "grVwldexchsettings", "EXCHANGE", "ExchSubBrokerCode", "REFIsProClient"))
+            Assert.Equal({"BSE/CAPITAL/T22EXS"}, Rows(screen, "loUsrLDDetails", "grVwldexchbase", "EXCHANGE", "ExchSegment", "BaseClientID"))
+            Assert.Equal(New Date(2025, 4, 1), Grid(screen, "loUsrLDDetails", "grVwldexchbase").GetRowCellValue(0, "BaseStartDate"))
         Finally
             Close(screen, menu)
             DeleteTestClients()
