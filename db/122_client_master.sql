@@ -123,6 +123,10 @@ CREATE TABLE zensatro.tblldclexchsettings (ncommonclientnumber numeric, exchange
 CREATE TABLE zensatro.tblldclexchbase (ncommonclientnumber numeric, exchange varchar(20), exchsegment varchar(40),
     basesubbrokercode varchar(20), basesubbrokername varchar(100), basestartdate date, baseaadharlinking varchar(1),
     baseclientid varchar(20));
+-- Its commodity items grid, under the columns of the commodity modification's designer (frmCommodityDetMod.3), in the
+-- table that screen reads.
+CREATE TABLE zensatro.tblldclcommodityitems (ncommonclientnumber numeric, cexchange varchar(10), ccommodityitem varchar(100),
+    cflag varchar(1));
 
 -- New adds a client under the next common client number, unless its code is another client's; Mod changes the
 -- client of that code. Answers "99" and a message when done, else "01" and the refusal.
@@ -133,7 +137,7 @@ CREATE PROCEDURE zensatro.sp_saveclientmaster(OUT oresult varchar, icmode varcha
     icowncode varchar, icterminalid varchar, iccdslbranch varchar, iccdslboid varchar, icnsdlbranch varchar,
     icuser varchar, icsegments varchar, icbrokerage varchar, icfirms varchar, icdelivery varchar,
     icturnover varchar, icextra varchar, iccarryforward varchar, icbanks varchar, icdps varchar,
-    icexchsettings varchar, icexchbase varchar)
+    icexchsettings varchar, icexchbase varchar, iccommodities varchar)
 LANGUAGE plpgsql SECURITY DEFINER AS $$
 DECLARE
   n numeric;
@@ -198,6 +202,9 @@ BEGIN
   INSERT INTO zensatro.tblldclexchbase
     SELECT n, c[1], c[2], c[3], c[4], nullif(c[5], '')::date, c[6], c[7]
     FROM unnest(string_to_array(icexchbase, E'\n')) r, string_to_array(r, E'\t') c WHERE replace(r, E'\t', '') <> '';
+  DELETE FROM zensatro.tblldclcommodityitems WHERE ncommonclientnumber = n;
+  INSERT INTO zensatro.tblldclcommodityitems SELECT n, c[1], c[2], c[3]
+    FROM unnest(string_to_array(iccommodities, E'\n')) r, string_to_array(r, E'\t') c WHERE replace(r, E'\t', '') <> '';
   oresult := '99Client ' || icclientcode || ' Saved Successfully';
 END $$;
 
@@ -220,6 +227,7 @@ BEGIN
   DELETE FROM zensatro.tblldcldpdetails WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblldclexchsettings WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblldclexchbase WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblldclcommodityitems WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblclmast WHERE ncommonclientnumber = n;
   oresult := '99Client ' || icclientcode || ' Deleted Successfully';
 END $$;
@@ -273,7 +281,7 @@ BEGIN
       FROM zensatro.tblldclbrokcharges c JOIN zensatro.tblclmast m ON m.ncommonclientnumber = c.ncommonclientnumber
       WHERE m.cclientcode = %L AND c.ckind = %L ORDER BY c.ctid', t, icclientcode, k);
   END LOOP;
-  DROP TABLE IF EXISTS tt_clientbank, tt_clientdp, tt_clientexchsettings, tt_clientexchbase;
+  DROP TABLE IF EXISTS tt_clientbank, tt_clientdp, tt_clientexchsettings, tt_clientexchbase, tt_clientcommodity;
   CREATE TEMP TABLE tt_clientbank ON COMMIT DROP AS
     SELECT b.cbankcode AS "CBANKCODE", b.cbankname AS "CBANKNAME", b.cbankaccountnumber AS "CBANKACCOUNTNUMBER",
            b.nbankaccounttype AS "NBANKACCOUNTTYPE", b.cifsccode AS "CIFSCCODE", b.cbankmicrcode AS "CBANKMICRCODE",
@@ -298,5 +306,9 @@ BEGIN
            e.baseaadharlinking AS "BaseAadharLinking", e.baseclientid AS "BaseClientID"
     FROM zensatro.tblldclexchbase e JOIN zensatro.tblclmast m ON m.ncommonclientnumber = e.ncommonclientnumber
     WHERE m.cclientcode = icclientcode ORDER BY e.ctid;
+  CREATE TEMP TABLE tt_clientcommodity ON COMMIT DROP AS
+    SELECT i.cexchange AS "CEXCHANGE", i.ccommodityitem AS "CCOMMODITYITEM", i.cflag AS "CFLAG"
+    FROM zensatro.tblldclcommodityitems i JOIN zensatro.tblclmast m ON m.ncommonclientnumber = i.ncommonclientnumber
+    WHERE m.cclientcode = icclientcode ORDER BY i.ctid;
   oresult := '99';
 END $$;

@@ -3,8 +3,8 @@
 ' held them, nor the Escape reset (ESCfee) and the Ctrl+F and Ctrl+B jumps: written from those callers. A client is
 ' kept in this program's client tables (tblclmast with its general, KRA, FATCA, L&D, CDSL and NSDL details, as the
 ' client reports read them) through sp_saveclientmaster and sp_deleteclientmaster (db/122_client_master.sql), with the
-' rows of its L&D segment, brokerage, bank, DP and exchange settings grids and of the multi-firm grid, which
-' sp_clientmastergrids gives back (no piece that binds them builds: their SQL is hidden or another program's).
+' rows of its L&D segment, brokerage, bank, DP, exchange settings and commodity grids and of the multi-firm grid,
+' which sp_clientmastergrids gives back (no piece that binds them builds: their SQL is hidden or another program's).
 ' The open mode that .89's keys follow (mstrOpenMode) is empty while no client is entered or changed, else New or Mod.
 Imports DevExpress.XtraEditors
 
@@ -80,6 +80,7 @@ Partial Public Class FrmClientMaster_New
             .Add("icdps¥I¥C¥" & GridRows(loUsrLDDetails.grConDpDetails))
             .Add("icexchsettings¥I¥C¥" & GridRows(loUsrLDDetails.grconexchangerelatedsettings))
             .Add("icexchbase¥I¥C¥" & GridRows(loUsrLDDetails.grConldexchbase))
+            .Add("iccommodities¥I¥C¥" & GridRows(loUsrLDDetails.grconldcommoditydet))
         End With
         ' The answer starts with its status, 99 when the client is kept, then its message.
         Dim lcResult As String = CStr(LD_ExecProcedure("ZENSATRO.sp_saveclientmaster", loFields, gcUserId, gcUserPass, gcDataString(0), 1))
@@ -170,16 +171,17 @@ Partial Public Class FrmClientMaster_New
     ''' <summary>
     ''' Binds the grids the save keeps to the client's rows (none for a blank code, which gives a new client's grids
     ''' their columns): the L&amp;D tab's segments, its jobbing, delivery, turnover, extra charge and carry forward
-    ''' brokerage, its bank and DP accounts, exchange related settings and exchange base, and the multi-firm tab's firms.
+    ''' brokerage, its bank and DP accounts, exchange related settings, exchange base and commodity items, and the
+    ''' multi-firm tab's firms.
     ''' </summary>
     Private Sub ShowClientGrids(lcClientCode As String)
         Dim loFields As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & lcClientCode}
         Dim loQueries As New ArrayList From {"select * from tt_clientsegment¥Segments", "select * from tt_clientbrokerage¥Brokerage", "select * from tt_clientmultifirm¥Firms",
             "select * from tt_clientdelivery¥Delivery", "select * from tt_clientturnover¥Turnover", "select * from tt_clientextra¥Extra", "select * from tt_clientcarryforward¥CarryForward",
-            "select * from tt_clientbank¥Banks", "select * from tt_clientdp¥Dps", "select * from tt_clientexchsettings¥ExchSettings", "select * from tt_clientexchbase¥ExchBase"}
+            "select * from tt_clientbank¥Banks", "select * from tt_clientdp¥Dps", "select * from tt_clientexchsettings¥ExchSettings", "select * from tt_clientexchbase¥ExchBase", "select * from tt_clientcommodity¥Commodities"}
         Dim lcError As String = ""
         Dim ldsRows As DataSet = LD_ExecProcedureTemp("ZENSATRO.sp_clientmastergrids", loFields, 0, loQueries, lcError)
-        If ldsRows Is Nothing OrElse ldsRows.Tables.Count < 11 Then Exit Sub
+        If ldsRows Is Nothing OrElse ldsRows.Tables.Count < 12 Then Exit Sub
         loUsrLDDetails.grconldsegmentinformation.DataSource = ldsRows.Tables("Segments").DefaultView
         loUsrLDDetails.grconldjobbingbrokerage.DataSource = ldsRows.Tables("Brokerage").DefaultView
         loUsrLDDetails.grconlddeliverybrokerage.DataSource = ldsRows.Tables("Delivery").DefaultView
@@ -191,6 +193,7 @@ Partial Public Class FrmClientMaster_New
         loUsrLDDetails.grConDpDetails.DataSource = ldsRows.Tables("Dps").DefaultView
         loUsrLDDetails.grconexchangerelatedsettings.DataSource = ldsRows.Tables("ExchSettings").DefaultView
         loUsrLDDetails.grConldexchbase.DataSource = ldsRows.Tables("ExchBase").DefaultView
+        loUsrLDDetails.grconldcommoditydet.DataSource = ldsRows.Tables("Commodities").DefaultView
     End Sub
 
     ''' <summary>A grid's rows as the save hands them on: a row a line, its cells split by tabs (a date as yyyy-MM-dd).</summary>

@@ -263,10 +263,10 @@ Public Class ClientMasterTests
         End Try
     End Sub
 
-    ''' <summary>A found client's exchange related settings and exchange base rows on the L&amp;D tab, entered on Edit
-    ''' (Ctrl+E, Ctrl+S), are kept and shown again with the client.</summary>
+    ''' <summary>A found client's exchange related settings, exchange base and commodity item rows on the L&amp;D tab,
+    ''' entered on Edit (Ctrl+E, Ctrl+S), are kept and shown again with the client.</summary>
     <Fact>
-    Public Sub EditedClientKeepsItsExchangeSettings()
+    Public Sub EditedClientKeepsItsExchangeSettingsAndCommodities()
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim shown As List(Of String) = Nothing
@@ -276,11 +276,13 @@ Public Class ClientMasterTests
             Press(screen, Keys.Control Or Keys.E, "T22EXS")
             AddRow(screen, "loUsrLDDetails", "grVwldexchsettings", "EXCHANGE", "NSE", "ExchSubBrokerCode", "SB22", "REFIsProClient", "N")
             AddRow(screen, "loUsrLDDetails", "grVwldexchbase", "EXCHANGE", "BSE", "ExchSegment", "CAPITAL", "BaseStartDate", "2025-04-01", "BaseClientID", "T22EXS")
+            AddRow(screen, "loUsrLDDetails", "grvwldcommoditydet", "CEXCHANGE", "MCX", "CCOMMODITYITEM", "GOLD", "CFLAG", "Y")
             Assert.Equal({"Client T22EXS Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
             Press(screen, Keys.Control Or Keys.E, "T22EXS")
             Assert.Equal({"NSE/SB22/N"}, Rows(screen, "loUsrLDDetails", "grVwldexchsettings", "EXCHANGE", "ExchSubBrokerCode", "REFIsProClient"))
             Assert.Equal({"BSE/CAPITAL/T22EXS"}, Rows(screen, "loUsrLDDetails", "grVwldexchbase", "EXCHANGE", "ExchSegment", "BaseClientID"))
             Assert.Equal(New Date(2025, 4, 1), Grid(screen, "loUsrLDDetails", "grVwldexchbase").GetRowCellValue(0, "BaseStartDate"))
+            Assert.Equal({"MCX/GOLD/Y"}, Rows(screen, "loUsrLDDetails", "grvwldcommoditydet", "CEXCHANGE", "CCOMMODITYITEM", "CFLAG"))
         Finally
             Close(screen, menu)
             DeleteTestClients()
