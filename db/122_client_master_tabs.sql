@@ -2,12 +2,13 @@
 -- each tab shows, kept by the client master's save beside the client's main fields (db/122_client_master.sql), and
 -- given back when the client is found again.
 
--- One field of one tab of a client: the tab's user control and the field's control by name, with its value.
+-- One field of one tab of a client: the tab's user control and the field's control by name, with its value; or
+-- one row of a tab's grid: the grid by name, the row's number and its cells split by tabs.
 CREATE TABLE zensatro.tblclmasttabfields (
     cclientcode varchar(20),
     ctab varchar(40),
     cfield varchar(60),
-    cvalue varchar(500)
+    cvalue text
 );
 
 -- Keeps a tab's fields for the client: its earlier ones go, then one row per "name=value" line of icfields.

@@ -2,7 +2,7 @@
 ' fields, which the save and find of FrmClientMaster_New.Save.vb keep and show beside the client's main fields. The
 ' pieces that read and wrote them wait (their SQL is another program's or hidden): each tab's fields are kept as
 ' they stand, by their controls' names, through sp_saveclientmastertab and sp_clientmastertabs
-' (db/122_client_master_tabs.sql).
+' (db/122_client_master_tabs.sql). So are the rows of the CDSL, NSDL and KRA tabs' grids (KeptGrids), a row a line.
 Imports DevExpress.XtraEditors
 
 Partial Public Class FrmClientMaster_New
@@ -30,6 +30,71 @@ Partial Public Class FrmClientMaster_New
             Dim loFields As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & ctxtClientCode.Text.Trim(), "ictab¥I¥C¥" & loTab.GetType().Name, "icfields¥I¥C¥" & lcFields}
             LD_ExecProcedure("ZENSATRO.sp_saveclientmastertab", loFields, gcUserId, gcUserPass, gcDataString(0), 1)
         Next
+        For Each loGrid In KeptGrids()
+            Dim lcRows = GridRows(loGrid.Grid)
+            Dim lcLines = If(lcRows = "", "", String.Join(vbLf, lcRows.Split(CChar(vbLf)).Select(Function(r, i) i & "=" & r)))
+            Dim loFields As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & ctxtClientCode.Text.Trim(), "ictab¥I¥C¥" & loGrid.Grid.Name, "icfields¥I¥C¥" & lcLines}
+            LD_ExecProcedure("ZENSATRO.sp_saveclientmastertab", loFields, gcUserId, gcUserPass, gcDataString(0), 1)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The grids of the CDSL, NSDL and KRA tabs whose rows are kept with the client, with the columns the program's
+    ''' own pieces give them: the CDSL POA holders (frmPOAmodification.3.Designer), co-applicant holders, nominees and
+    ''' their guardians (the queries of FrmClientMaster_New.53), the MICR bank details (.49), the NSDL POA
+    ''' (.57's setNSDLGrids) and the KRA directors (UsrOtherDetails2.2.Designer, with the two columns the load shows).
+    ''' </summary>
+    Private Function KeptGrids() As (Grid As DevExpress.XtraGrid.GridControl, Columns As String)()
+        Return {(loUsrCDSLDetails.grConcdslholder, "nholderno,cclientname,cmasterpoaid"),
+            (loUsrCDSLDetails.grconcdslholderdt, "COApplicantSrNO,COApplicantHolderSrno,COApplicantdpid,COapplicantClientid,COApplicantHolderName,COApplicantNSDLStatus,COApplicantCDSLStatus," &
+                "COApplicantAddr1,COApplicantAddr2,COApplicantAddr3,COApplicantCity,COApplicantCityCode,COApplicantState,COApplicantStateCode,COApplicantPinCode,COApplicantCountryCode," &
+                "COApplicantCountry,COApplicantPAN,COApplicantCITUIN,COApplicantHldHenEmail,COApplicantdob,COApplicantphone,COApplicantemail,COApplicantsrno1,COapplicantldphn1," &
+                "COApplicantmobile1,COApplicantemail1,COApplicantsrno2,COApplicantldphn2,COApplicantmobile2,COApplicantemail2"),
+            (loUsrCDSLDetails.grconcdslnominee, "NomineeSrNO,NomineeHolderSrno,NomineeRefNo,NomineeName,NomineeRegnNo,NomineeDPID,NomineeDPHoldername,NomineeClientid,NomineeDPTypeCDSL," &
+                "NomineeRelationName,NomineeAddress1,NomineeAddress2,NomineeAddress3,NomineeCity,NomineeCityCode,NomineeState,NomineeStateCode,NomineeISDCode,NomineePhoneMobile," &
+                "NomineePinCode,NomineeCountryCode,NomineeCountry,NomineeShareAlloc,nomineestatus,sameasapplicant,NomineeGrdName,NomineeLegGrdRelationName,NomineeLegGrdAddress1," &
+                "NomineeLegGrdAddress2,NomineeLegGrdAddress3,NomineeLegGrdCity,NomineeLegGrdCityCode,NomineeLegGrdState,NomineeLegGrdStateCode,NomineeGrdISDCode,NomineeGrdPhoneMobile," &
+                "NomineeLegGrdPinCode,NomineeLegGrdCountryCode,NomineeLegGrdCountry,proofDocument"),
+            (loUsrCDSLDetails.grconcdslnmguardian, "GuardianSrNO,GuardianHolderSrno,GuardianRefNo,GuardianName,GuardianRegnNo,GuardianDPID,GuardianDPHoldername,GuardianClientid," &
+                "GuardianDPTypeCDSL,GuardianRelationName,GuardianAddress1,GuardianAddress2,GuardianAddress3,GuardianCity,GuardianCityCode,GuardianState,GuardianStateCode,GuardianISDCode," &
+                "GuardianPhoneMobile,GuardianPinCode,GuardianCountryCode,GuardianCountry,CoApplicantname,COApplicantSrNo,CoApplicantdpid,CoApplicantClientid,COApplicantHolderName," &
+                "COAppISDCode,COAppPhoneMobile,COApplicantIDPAN,COApplicantCOstateid,COApplicantCOstate,COApplicantHDLId,COApplicantCITuin,COApplicantdob,COApplicantphone," &
+                "COApplicantemail,COApplicantsrn1,COApplicantldphn1,COApplicantmob1,COApplicantemail1,COApplicantsrn2,COApplicantldphn2,COApplicantmob2,COApplicantemail2"),
+            (loUsrCDSLDetails.grConcdslmicrbankdetails, "CDSL_MICRDETAILULD,CDSL_MICRID,CDSL_MICR,CDSL_MICRSTATUS,CDSL_CANCELLEDCHEQUESTAYSECURE,CDSL_SEQ,CDSL_SEQNO"),
+            (loUsrNSDLDetails.grConnsdlpoadet, "nsdlpoaspid,NSDLPOADELETE,nsdlpoaname,nsdlpoapincode,nsdlpoatelno,nsdlpoaemail,nsdlpoahoboId,PoaSpId,del,IIT_Status"),
+            (loUsrKRADetails.grConkradirector, "NHOLDER,NTRANSACTION,CUPDATECODE,CDINUID,CEIDNUMBER,CADDITIONALPAN,CADDITIONALNAME,CRELATIONSHIPDESC,CPEPSTATUSDESC,CRELATIONSHIPCODE," &
+                "CPEPSTATUSCODE,CADDRESSPROOFDESC,CADDRESS1,CADDRESS2,CADDRESS3,CCITY,CPIN,CSTATE,COTHERSTATE,CCOUNTRY,CSTATECODE,COTHERRELATION,CDESIGNATION,CEMAILID,CMOBILE,CGENDER," &
+                "CMARITIALSTATUS,CRESIDENTIALSTATUS,CNAMEASPERPAN,CRELID,strpantype3,strorgtype3")}
+    End Function
+
+    ''' <summary>
+    ''' Binds each kept grid to the rows kept for the client (ldtFields: ctab the grid's name, cfield the row's number,
+    ''' cvalue its cells split by tabs), or to no rows where ldtFields is Nothing.
+    ''' </summary>
+    Private Sub ShowTabGrids(ldtFields As DataTable)
+        For Each loGrid In KeptGrids()
+            Dim ldtRows As New DataTable(loGrid.Grid.Name)
+            For Each lcColumn In loGrid.Columns.Split(","c)
+                ldtRows.Columns.Add(lcColumn)
+            Next
+            If ldtFields IsNot Nothing Then
+                For Each ldrRow In ldtFields.Select("ctab = '" & loGrid.Grid.Name & "'").OrderBy(Function(r) CInt(r("cfield")))
+                    ldtRows.Rows.Add(ldrRow("cvalue").ToString().Split(CChar(vbTab)).Take(ldtRows.Columns.Count).ToArray())
+                Next
+            End If
+            loGrid.Grid.DataSource = ldtRows.DefaultView
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The kept grids are emptied with the L&amp;D tab's grids, which the form binds afresh as it clears its tabs
+    ''' (ESCfee, on New, Escape and before a client is found): a blank client code then gives them no rows.
+    ''' </summary>
+    Private Sub FrmClientMaster_KeepTabGrids(sender As Object, e As EventArgs) Handles MyBase.Load
+        For Each loGrid In KeptGrids()
+            ClientMasterLayout.Fields(CType(loGrid.Grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView), loGrid.Columns.Split(","c))
+        Next
+        AddHandler loUsrLDDetails.grconldsegmentinformation.DataSourceChanged, Sub() If ctxtClientCode.Text.Trim() = "" Then ShowTabGrids(Nothing)
     End Sub
 
     ''' <summary>Shows the fields kept on each tab for the client found.</summary>
@@ -37,6 +102,7 @@ Partial Public Class FrmClientMaster_New
         Dim loFields As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & pcClientCode, "ocurtabs¥O¥R¥"}
         Dim ldtFields = TryCast(LD_ExecProcedure("ZENSATRO.sp_clientmastertabs", loFields, gcUserId, gcUserPass, gcDataString(0), 3), DataTable)
         If ldtFields Is Nothing Then Exit Sub
+        ShowTabGrids(ldtFields)
         For Each loTab In KeptTabs()
             Dim loTabFields = TabFields(loTab)
             For Each ldrField As DataRow In ldtFields.Select("ctab = '" & loTab.GetType().Name & "'")

@@ -574,4 +574,48 @@ Partial Public Class ClientMasterTests
             legal(16) = ""
         End Try
     End Sub
+
+    ''' <summary>The CDSL, NSDL and KRA tabs' grids (the CDSL POA and co-applicant holders, nominees, their guardians,
+    ''' MICR bank details, the NSDL POA, the KRA directors) take rows on a new client (Ctrl+N), are kept
+    ''' by the save (Ctrl+S) and shown again when the client is found (Ctrl+E), where a change adds a row; the next new
+    ''' client starts with them empty.</summary>
+    <Fact>
+    Public Sub TabGridsAreSavedAndFoundAgain()
+        Dim grids = {("loUsrCDSLDetails", "grvwcdslholder", "cclientname"), ("loUsrCDSLDetails", "grvwcdslholderdt", "COApplicantHolderName"),
+                     ("loUsrCDSLDetails", "grvwcdslnmguardian", "GuardianName"), ("loUsrCDSLDetails", "grvwcdslmicrbankdetails", "CDSL_MICR"),
+                     ("loUsrNSDLDetails", "grvwnsdlpoadet", "nsdlpoaname"),
+                     ("loUsrCDSLDetails", "grvwcdslnominee", "NomineeName"), ("loUsrKRADetails", "grvwkradirector", "CADDITIONALNAME")}
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            Press(screen, Keys.Control Or Keys.N)
+            Member(Of Control)(screen, "ctxtClientCode").Text = "T22GRD"
+            Field(screen, "loUsrGenInfo", "ctxtGenfirstname").Text = "RAVI"
+            Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text = "9800000023"
+            For Each g In grids
+                AddRow(screen, g.Item1, g.Item2, g.Item3, "A " & g.Item3)
+            Next
+            AddRow(screen, "loUsrCDSLDetails", "grvwcdslnominee", "NomineeName", "B", "NomineeShareAlloc", "40")
+            Assert.Equal({"Client T22GRD Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            Press(screen, Keys.Control Or Keys.E, "T22GRD")
+            AddRow(screen, "loUsrKRADetails", "grvwkradirector", "CADDITIONALNAME", "C", "CPIN", "411001")
+            Assert.Equal({"Client T22GRD Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            Press(screen, Keys.Control Or Keys.N)
+            Press(screen, Keys.Escape)
+            Assert.All(grids, Sub(g) Assert.Equal(0, Grid(screen, g.Item1, g.Item2).RowCount))
+            Press(screen, Keys.Control Or Keys.E, "T22GRD")
+            For Each g In grids.Take(5)
+                Assert.Equal({"A " & g.Item3}, Rows(screen, g.Item1, g.Item2, g.Item3))
+            Next
+            Assert.Equal({"A NomineeName/", "B/40"}, Rows(screen, "loUsrCDSLDetails", "grvwcdslnominee", "NomineeName", "NomineeShareAlloc"))
+            Assert.Equal({"A CADDITIONALNAME/", "C/411001"}, Rows(screen, "loUsrKRADetails", "grvwkradirector", "CADDITIONALNAME", "CPIN"))
+        Finally
+            Close(screen, menu)
+            DeleteTestClients()
+            Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
+                Invoke(Nothing, {"delete from tblclmasttabfields where cclientcode like 'T22%'"})
+        End Try
+    End Sub
 End Class
