@@ -40,12 +40,15 @@ Partial Public Class FrmClientMaster_New
 
     ''' <summary>
     ''' The grids of the CDSL, NSDL and KRA tabs whose rows are kept with the client, with the columns the program's
-    ''' own pieces give them: the CDSL POA holders (frmPOAmodification.3.Designer), co-applicant holders, nominees and
-    ''' their guardians (the queries of FrmClientMaster_New.53), the MICR bank details (.49), the NSDL POA
-    ''' (.57's setNSDLGrids) and the KRA directors (UsrOtherDetails2.2.Designer, with the two columns the load shows).
+    ''' own pieces give them: the CDSL POA holders and master POAs (frmPOAmodification.3.Designer), co-applicant
+    ''' holders, nominees and their guardians (the queries of FrmClientMaster_New.53), the MICR bank details (.49), the
+    ''' NSDL POA, nominees, their guardians and coparceners (.57's setNSDLGrids) and the KRA directors
+    ''' (UsrOtherDetails2.2.Designer, with the two columns the load shows).
     ''' </summary>
     Private Function KeptGrids() As (Grid As DevExpress.XtraGrid.GridControl, Columns As String)()
         Return {(loUsrCDSLDetails.grConcdslholder, "nholderno,cclientname,cmasterpoaid"),
+            (loUsrCDSLDetails.grConcdslmasterpoa, "NHOLDER,CMASTERPOAID,CPOAID,DPOASETUPDATE,DEFFECTIVEFROMDATE,DEFFECTIVEENDDATE,CPOATOOPERATEACCOUNT,CGPABPAFLAG,CPOASTATUS," &
+                "CREMARKS,CCDSLSTATUS,DEL"),
             (loUsrCDSLDetails.grconcdslholderdt, "COApplicantSrNO,COApplicantHolderSrno,COApplicantdpid,COapplicantClientid,COApplicantHolderName,COApplicantNSDLStatus,COApplicantCDSLStatus," &
                 "COApplicantAddr1,COApplicantAddr2,COApplicantAddr3,COApplicantCity,COApplicantCityCode,COApplicantState,COApplicantStateCode,COApplicantPinCode,COApplicantCountryCode," &
                 "COApplicantCountry,COApplicantPAN,COApplicantCITUIN,COApplicantHldHenEmail,COApplicantdob,COApplicantphone,COApplicantemail,COApplicantsrno1,COapplicantldphn1," &
@@ -62,6 +65,14 @@ Partial Public Class FrmClientMaster_New
                 "COApplicantemail,COApplicantsrn1,COApplicantldphn1,COApplicantmob1,COApplicantemail1,COApplicantsrn2,COApplicantldphn2,COApplicantmob2,COApplicantemail2"),
             (loUsrCDSLDetails.grConcdslmicrbankdetails, "CDSL_MICRDETAILULD,CDSL_MICRID,CDSL_MICR,CDSL_MICRSTATUS,CDSL_CANCELLEDCHEQUESTAYSECURE,CDSL_SEQ,CDSL_SEQNO"),
             (loUsrNSDLDetails.grConnsdlpoadet, "nsdlpoaspid,NSDLPOADELETE,nsdlpoaname,nsdlpoapincode,nsdlpoatelno,nsdlpoaemail,nsdlpoahoboId,PoaSpId,del,IIT_Status"),
+            (loUsrNSDLDetails.grconnsdlclnomineedt, "nomineedtid,nomineetype,clientcd,Percentage,mobileno,deletenominee,Nominee_name,Nominee_adr1,Nominee_adr2,Nominee_adr3," &
+                "Nominee_city,Nominee_state,Nominee_country,Nominee_PinCode,Nominee_rel,Nominee_minflag,Nominee_guardianflag,Nominee_G_name,Nominee_G_adr1,Nominee_G_adr2," &
+                "Nominee_G_adr3,Nominee_G_city,Nominee_G_state,Nominee_G_country,Nominee_G_pincode,Nominee_breakupflag,PANnumber_NomG"),
+            (loUsrNSDLDetails.grconnsdlnmguardian, "nomineedtid,nomineetype,clientcd,Percentage,mobileno,deletenominee,Nominee_name,Nominee_adr1,Nominee_adr2,Nominee_adr3," &
+                "Nominee_city,Nominee_state,Nominee_country,Nominee_PinCode,Nominee_rel,Nominee_minflag,Nominee_guardianflag,Nominee_G_name,Nominee_G_adr1,Nominee_G_adr2," &
+                "Nominee_G_adr3,Nominee_G_city,Nominee_G_state,Nominee_G_country,PANnumber_NomG"),
+            (loUsrNSDLDetails.grconnsdlcoparcener, "nsdlcopspid,DELETE,NSDLCOPDECCD,NSDLCOPNAME,NSDLCOPPER,NSDLCOPDECSTATUS,NSDLCOPR1,NSDLCOPR2,NSDLCOPR3,NSDLCOPCITY,NSDLCOPSTATECD," &
+                "NSDLCOPPINCODE,NSDLCOPCONTRY,NSDLCOPDOB,NSDLCOPNATIONALTY,NSDLCOPOCCASIONAGE,NSDLCOPPHNO,NSDLCOPHPNO,NSDLCOPFAXBNO,NSDLCOPFAXRNO,NSDLCOPEMAIL,NSDLDEACTMODE"),
             (loUsrKRADetails.grConkradirector, "NHOLDER,NTRANSACTION,CUPDATECODE,CDINUID,CEIDNUMBER,CADDITIONALPAN,CADDITIONALNAME,CRELATIONSHIPDESC,CPEPSTATUSDESC,CRELATIONSHIPCODE," &
                 "CPEPSTATUSCODE,CADDRESSPROOFDESC,CADDRESS1,CADDRESS2,CADDRESS3,CCITY,CPIN,CSTATE,COTHERSTATE,CCOUNTRY,CSTATECODE,COTHERRELATION,CDESIGNATION,CEMAILID,CMOBILE,CGENDER," &
                 "CMARITIALSTATUS,CRESIDENTIALSTATUS,CNAMEASPERPAN,CRELID,strpantype3,strorgtype3")}
