@@ -40,7 +40,6 @@ Public Module ReportMembers
     Public crG As clsReport
     Public pcFlag As String = ""
     Public g_pnIsFileSave As Boolean
-    Public mbCanClose As Boolean
     Public xGodownTag1 As String = ""
     Public gp_UserId As String = ""
     Public gp_Session As String = ""

@@ -163,8 +163,8 @@ Partial Public Class frmcomrpt
     ''' </summary>
     Private Sub frmcomrpt_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' The window stays open until mbCanClose is True.
-            If Not mbCanClose Then
+            ' The window stays open until Exit's confirmed close sets blnEODReport.
+            If Not blnEODReport Then
                 e.Cancel = True
             End If
             g_pnIsFileSave = True

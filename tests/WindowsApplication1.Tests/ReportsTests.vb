@@ -370,6 +370,32 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ''' <summary>Exit asks before it closes the screen: answered No, the screen stays; answered Yes (the question's Yes
+    ''' button clicked), it closes.</summary>
+    <Fact>
+    Public Sub ReportCriteriaScreenClosesOnlyWhenExitIsConfirmed()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmcomrpt)(menu, "mnuutireport1")
+            Dim exitButton = CType(Member(screen, "btnExit"), DevExpress.XtraEditors.SimpleButton)
+            Assert.Single(LoginTests.Answering(Sub() exitButton.PerformClick()))
+            Assert.False(screen.IsDisposed)
+            Dim timer As New Timer With {.Interval = 300}
+            AddHandler timer.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                           Dim yes = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                           If yes IsNot Nothing Then yes.PerformClick() Else f.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            Try
+                exitButton.PerformClick()
+            Finally
+                timer.Stop()
+            End Try
+            Assert.True(screen.IsDisposed)
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("mnuRptBrokReduction", GetType(WindowsApplication1.FrmBrokRedemReport))>
     <InlineData("mnuRptAccountSummary", GetType(WindowsApplication1.frmRptAccountSummary))>
