@@ -1,7 +1,7 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
 ' project's SQL needs: ":name" binds, a quoted name in capitals (the unquoted name), "(+)" outer joins, LISTAGG … WITHIN GROUP,
-' TABLE(CAST(MULTISET(SELECT LEVEL FROM DUAL CONNECT BY LEVEL <= n) AS type)) (the numbers 1 to n as column_value), a subquery in FROM without a name, '' as a DECODE default or a selected column is NULL, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
+' TABLE(CAST(MULTISET(SELECT LEVEL FROM DUAL CONNECT BY LEVEL <= n) AS type)) (the numbers 1 to n as column_value), PIVOT, a subquery in FROM without a name, '' as a DECODE default or a selected column is NULL, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
 ' (every link points at this database: table@link names the table in the schema of the link's user, user_db_links) and the names of packaged procedures. String
 ' literals, other quoted names and comments are left as they are.
 Imports System.Text
@@ -33,6 +33,10 @@ Namespace Oracle.ManagedDataAccess.Client
         Private ReadOnly WithinGroup As New Regex("^\s*WITHIN\s+GROUP\s*(\()\s*ORDER\s+BY\b", RegexOptions.IgnoreCase)
         Private ReadOnly LevelTableStart As New Regex("(?<![\w.$#])TABLE\s*\(", RegexOptions.IgnoreCase)
         Private ReadOnly LevelQuery As New Regex("^TABLE\s*\(\s*CAST\s*\(\s*MULTISET\s*\(\s*SELECT\s+LEVEL\s+FROM\s+DUAL\s+CONNECT\s+BY\s+LEVEL\s*<=\s*([\s\S]*)\)\s*AS\s+[\w$#.]+\s*\)\s*\)$", RegexOptions.IgnoreCase)
+        Private ReadOnly PivotStart As New Regex("\)\s*([A-Za-z_][\w$#]*)?\s*\bPIVOT\s*\(", RegexOptions.IgnoreCase)
+        Private ReadOnly PivotClause As New Regex("^\s*([\s\S]+?)\s+FOR\s+(\S+)\s+IN\s*\(([\s\S]*)\)\s*$", RegexOptions.IgnoreCase)
+        Private ReadOnly SelectWord As New Regex("\bSELECT\b", RegexOptions.IgnoreCase)
+        Private ReadOnly LastName As New Regex("([^\s.]+)\s*$")
         Private ReadOnly OuterJoinMark As String = ChrW(3)
         Private ReadOnly OuterMark As New Regex("\(\s*\+\s*\)")
         Private ReadOnly MarkedColumn As New Regex("([A-Za-z_][\w$#]*)\s*\.\s*[A-Za-z_][\w$#]*\s*" & ChrW(3))
@@ -102,6 +106,7 @@ Namespace Oracle.ManagedDataAccess.Client
             code = LinkedName.Replace(code, Function(m) If(Links IsNot Nothing AndAlso Links.ContainsKey(m.Groups(2).Value), Links(m.Groups(2).Value) & "." & m.Groups(1).Value, m.Value))
             code = ListAggregates(code)
             code = LevelTables(code)
+            code = Pivots(code, literals)
             code = OuterJoins(code)
             code = NameSubqueries(code)
             For Each rw In Rewrites
@@ -163,6 +168,41 @@ Namespace Oracle.ManagedDataAccess.Client
                     code = code.Substring(0, m.Index) & "LATERAL (SELECT generate_series(1, " & inner.Groups(1).Value & ") AS column_value)" & code.Substring(close)
                 End If
                 m = LevelTableStart.Match(code, m.Index + 1)
+            End While
+            Return code
+        End Function
+
+        ''' <summary>
+        ''' (subquery) name PIVOT (aggregate FOR column IN (value name, ...)) is the subquery's rows grouped by its other
+        ''' columns (those its first SELECT names), with the aggregate FILTER (WHERE column = value) under each name.
+        ''' </summary>
+        Private Function Pivots(code As String, literals As List(Of String)) As String
+            Dim columnName = Function(item As String) Masked.Replace(LastName.Match(item).Groups(1).Value, Function(k) literals(CInt(k.Groups(1).Value))).Trim(""""c).ToUpperInvariant()
+            Dim m = PivotStart.Match(code)
+            While m.Success
+                Dim open As Integer = m.Index, depth As Integer = 0
+                Do
+                    If code(open) = ")"c Then depth += 1
+                    If code(open) = "("c Then depth -= 1
+                    open -= 1
+                Loop While depth > 0 AndAlso open >= 0
+                Dim clauseOpen = m.Index + m.Length - 1
+                Dim clauseClose = AfterClose(code, clauseOpen)
+                Dim clause = PivotClause.Match(code.Substring(clauseOpen + 1, clauseClose - clauseOpen - 2))
+                Dim inner = code.Substring(open + 2, m.Index - open - 2)
+                Dim first = TopLevel(inner, SelectWord).FirstOrDefault()
+                Dim from = TopLevel(inner, FromWord).FirstOrDefault()
+                If depth = 0 AndAlso clause.Success AndAlso first IsNot Nothing AndAlso from IsNot Nothing Then
+                    Dim column = columnName(clause.Groups(2).Value)
+                    Dim groups = SplitTopLevel(inner.Substring(first.Index + first.Length, from.Index - first.Index - first.Length), Comma).
+                        Select(Function(i) LastName.Match(i).Groups(1).Value).Where(Function(n) columnName(n) <> column).ToList()
+                    Dim cells = SplitTopLevel(clause.Groups(3).Value, Comma).Select(Function(v) v.Trim().Split({" "c}, 2)).
+                        Select(Function(v) clause.Groups(1).Value & " FILTER (WHERE " & clause.Groups(2).Value & " = " & v(0) & ") " & If(v.Length > 1, v(1), v(0)))
+                    Dim name = If(m.Groups(1).Success, m.Groups(1).Value, "pivot1")
+                    code = code.Substring(0, open + 1) & "(SELECT " & String.Join(", ", groups.Concat(cells)) & " FROM (" & inner & ") " & name &
+                        If(groups.Count > 0, " GROUP BY " & String.Join(", ", groups), "") & ") " & name & code.Substring(clauseClose)
+                End If
+                m = PivotStart.Match(code, open + 2)
             End While
             Return code
         End Function
