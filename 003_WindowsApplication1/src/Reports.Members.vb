@@ -1172,8 +1172,10 @@ End Class
 
 Partial Friend Class FrmAuditLdReports_Helper
     ''' <summary>The query of the report's grid, which FillGridDetails asks for under this name: the helper's own
-    ''' GetDataQuery (FillOwnCode_Query reads the same query).</summary>
+    ''' GetDataQuery (FillOwnCode_Query reads the same query), for the report type its SetReportType, which
+    ''' nothing else called, reads from the boxes.</summary>
     Friend Function FillGridDetails_Query() As String
+        SetReportType()
         Return GetDataQuery()
     End Function
 End Class

@@ -43,4 +43,39 @@ Partial Public Class ReportsTests
             End Try
         End Using
     End Sub
+    ''' <summary>The client master audit trail's verify reports compare the client's settings here with the back office's
+    ''' (over @cmldlink): the jobbing brokerage verify lists the transmitted client whose jobbing brokerage code differs,
+    ''' prints and exports it.</summary>
+    <Fact>
+    Public Sub AuditTrailVerifyListsTheClientWhoseJobbingBrokerageDiffersFromTheBackOffice()
+        Using menu = LoggedInMenu()
+            Try
+                Execute("insert into tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, dmodifieddate) values (9932, 'RPT932', 'JOBBING CLIENT', 1, 'T', current_date)")
+                Execute("insert into tblldcldetails (ncommonclientnumber, cfirmnumber, cterminalid, cowncode) values (9932, 'F09', 'T932', 'OWN932')")
+                Execute("insert into tblldcljobbingbrok (ncommonclientnumber, cjobbingbrokcode, cfirmnumber, cexchcode, cgroupcode, dvalidupto, nprouctcode) values (9932, 'JB02', 'F09', 'NSE', 'EQ', date '2030-12-31', 1)")
+                Execute("insert into ldbo.ldfibs (firmnumber, code, ctermcode) values ('F09', 'L932', 'T932')")
+                Execute("insert into ldbo.clientjob (firmnumber, code, exchange, bookcode, brokcode, dvalidupto, nproductcode) values ('F09', 'L932', 'NSE', 'EQ', 'JB01', date '2030-12-31', 1)")
+                Dim screen = Open(Of WindowsApplication1.frmAuditLDReports)(menu, "RptClientMasterAudittrail")
+                ' The user picks CCM's details (its report types follow as the box is left) and the jobbing brokerage verify.
+                CType(Member(screen, "ccboShowDetails"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 0
+                Run(screen, "ccboShowDetails_LostFocus", screen, EventArgs.Empty)
+                CType(Member(screen, "ccboReportType"), DevExpress.XtraEditors.ComboBoxEdit).Text = "JOBBING BROK DETAILS VERIFY"
+                Edit(screen, "dteDateFrom").EditValue = New Date(2000, 1, 1)
+                Edit(screen, "dteDateTo").EditValue = Date.Today
+                Assert.Empty(LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
+                Dim grid = CType(Member(screen, "grvwAuditBankDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Dim client = Enumerable.Range(0, grid.RowCount).Single(Function(r) CStr(grid.GetRowCellValue(r, "LD Client Code")) = "OWN932")
+                Assert.Equal("JB01", grid.GetRowCellValue(client, "LdBrokCode"))
+                Assert.Equal("JB02", grid.GetRowCellValue(client, "CcmBrokCode"))
+                Assert.Contains(ShownRows(Sub() Run(screen, "cmdPrint_Click", screen, EventArgs.Empty)), Function(l) l.Contains("OWN932") AndAlso l.Contains("JB02"))
+                Assert.Contains(ShownRows(Sub() Run(screen, "cmdExcel_Click", screen, EventArgs.Empty)), Function(l) l.Contains("OWN932") AndAlso l.Contains("JB01"))
+            Finally
+                Execute("delete from ldbo.clientjob where code = 'L932'")
+                Execute("delete from ldbo.ldfibs where code = 'L932'")
+                Execute("delete from tblldcljobbingbrok where ncommonclientnumber = 9932")
+                Execute("delete from tblldcldetails where ncommonclientnumber = 9932")
+                Execute("delete from tblclmast where ncommonclientnumber = 9932")
+            End Try
+        End Using
+    End Sub
 End Class
