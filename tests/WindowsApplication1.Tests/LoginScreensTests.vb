@@ -7,7 +7,12 @@ Public Class LoginScreensTests
     Private Shared Function LogIn(password As String) As Boolean
         Using form As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = form.OnLoginLoad() AndAlso form.OnConnect(False, "CCMADMIN", password) AndAlso form.AfterConnectValidate())
+            LoginTests.Answering(Sub()
+                                     ok = form.OnLoginLoad()
+                                     ' The HO login, whichever login type an earlier test left (frmMenu's relogin sets it).
+                                     GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                                     ok = ok AndAlso form.OnConnect(False, "CCMADMIN", password) AndAlso form.AfterConnectValidate()
+                                 End Sub)
             Return ok
         End Using
     End Function
@@ -39,11 +44,16 @@ Public Class LoginScreensTests
     <Fact>
     Public Sub ChangePasswordFromTheMenuChangesTheLoginsPassword()
         Assert.True(LogIn("Ccm12345"))
-        Assert.Equal({"ZENSATRO - Change Password"}, ChangePassword("Ccm12345", "Ccm@2026x"))
-        Assert.False(LogIn("Ccm12345"))
-        Assert.True(LogIn("Ccm@2026x"))
-        ' Back to the seeded password, the same way.
-        Assert.Equal({"ZENSATRO - Change Password"}, ChangePassword("Ccm@2026x", "Ccm12345"))
-        Assert.True(LogIn("Ccm12345"))
+        Try
+            Assert.Equal({"ZENSATRO - Change Password"}, ChangePassword("Ccm12345", "Ccm@2026x"))
+            Assert.False(LogIn("Ccm12345"))
+            Assert.True(LogIn("Ccm@2026x"))
+            ' Back to the seeded password, the same way.
+            Assert.Equal({"ZENSATRO - Change Password"}, ChangePassword("Ccm@2026x", "Ccm12345"))
+            Assert.True(LogIn("Ccm12345"))
+        Finally
+            ' The other tests log in with the seeded password: a step that failed above gives it back.
+            If Not LogIn("Ccm12345") AndAlso LogIn("Ccm@2026x") Then ChangePassword("Ccm@2026x", "Ccm12345")
+        End Try
     End Sub
 End Class

@@ -130,7 +130,12 @@ Public Class LoginTests
     Public Sub SeededUserLogsInThroughFrmLogin()
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            Dim shown = Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Dim shown = Answering(Sub()
+                                       ok = login.OnLoginLoad()
+                                       ' The HO login, whichever login type an earlier test left (frmMenu's relogin sets it).
+                                       Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                                       ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                   End Sub)
             Assert.Empty(shown)
             Assert.True(ok)
             Assert.Equal("0010", Global_("gCompanyinfo")(16))

@@ -13,7 +13,12 @@ Public Class SharedHelpersTests
     Private Shared Sub LogIn()
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            LoginTests.Answering(Sub()
+                                      ok = login.OnLoginLoad()
+                                      ' The HO login, whichever login type an earlier test left (frmMenu's relogin sets it).
+                                      Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                                      ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                  End Sub)
             Assert.True(ok)
         End Using
     End Sub
