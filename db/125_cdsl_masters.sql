@@ -550,3 +550,67 @@ BEGIN
 END $$;
 CREATE VIEW zensatro.vw_brmast_cmcdsllink AS SELECT nfirmnumber AS bfirmno, cbranchcode AS bbrcode FROM dpcdsl.tblbrmast;
 CREATE VIEW zensatro.vw_brmast_cmnsdllink AS SELECT nfirmnumber AS bfirmno, cbranchcode AS bbrcode FROM dpnsdl.tblbrmast;
+
+-- Voucher series master (FrmCDSLVoucherSeriesMast, CDSL and NSDL): a voucher series of a branch for the financial year
+-- in each firm of the "~"-joined list; add ("I"), change ("U") or delete ("D"). The screen's lists (series, branches, banks,
+-- a tag's last number) are TORVEDOR's hidden getCDSLVoucherSeriesMast, so it does not reach this yet.
+DO $$
+DECLARE
+  s text;
+BEGIN
+  FOREACH s IN ARRAY ARRAY['dpcdsl', 'dpnsdl'] LOOP
+    EXECUTE format('CREATE TABLE %I.tblseries (nfirmnumber numeric, cseriescode varchar(10), cseriesdescription varchar(60),
+      cseriestag varchar(20), cseriesmonth varchar(10), cseriestype varchar(30), dseriesdate date, nlastseriesno numeric,
+      cbranchcode varchar(10), ncorrelate numeric, cbankcode varchar(10), cfinancialyear varchar(10))', s);
+  END LOOP;
+END $$;
+CREATE FUNCTION zensatro.save_dp_series(s text, iuact varchar, icfirmnumber varchar, icseriescode varchar, icseriesdescription varchar,
+  icseriestag varchar, icseriesmonth varchar, icseriestype varchar, idseriesdate varchar, inlastseriesno numeric, icbranchcode varchar,
+  incorrelate numeric, icbankcode varchar, icfinancialyear varchar, ioldcseriestag varchar) RETURNS varchar
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms numeric[] := array_remove(string_to_array(trim(coalesce(icfirmnumber, '')), '~'), '')::numeric[];
+  n integer;
+BEGIN
+  IF iuact = 'I' THEN
+    EXECUTE format('SELECT count(*) FROM %I.tblseries WHERE cseriescode = $1 AND cseriestag = $2 AND cfinancialyear = $3
+      AND nfirmnumber = ANY ($4)', s) INTO n USING icseriescode, icseriestag, icfinancialyear, firms;
+    IF n > 0 THEN RETURN 'ORA-20001: Series Code ' || icseriescode || ' already exists.'; END IF;
+    EXECUTE format('INSERT INTO %I.tblseries (nfirmnumber, cseriescode, cseriesdescription, cseriestag, cseriesmonth, cseriestype,
+      dseriesdate, nlastseriesno, cbranchcode, ncorrelate, cbankcode, cfinancialyear)
+      SELECT f, $1, $2, $3, nullif(trim($4), ''''), $5, to_date(nullif(trim($6), ''''), ''DD-Mon-YYYY''), $7, $8, $9, nullif(trim($10), ''''), $11
+      FROM unnest($12) f', s)
+      USING icseriescode, icseriesdescription, icseriestag, icseriesmonth, icseriestype, idseriesdate, inlastseriesno, icbranchcode,
+        incorrelate, icbankcode, icfinancialyear, firms;
+    RETURN '99~Record Saved Successfully';
+  ELSIF iuact = 'U' THEN
+    EXECUTE format('UPDATE %I.tblseries SET cseriesdescription = $2, cseriestag = $3, cseriesmonth = nullif(trim($4), ''''), cseriestype = $5,
+      dseriesdate = to_date(nullif(trim($6), ''''), ''DD-Mon-YYYY''), nlastseriesno = $7, ncorrelate = $8, cbankcode = nullif(trim($9), '''')
+      WHERE cseriescode = $1 AND cseriestag = coalesce($10, $3) AND cfinancialyear = $11 AND nfirmnumber = ANY ($12)', s)
+      USING icseriescode, icseriesdescription, icseriestag, icseriesmonth, icseriestype, idseriesdate, inlastseriesno, incorrelate,
+        icbankcode, ioldcseriestag, icfinancialyear, firms;
+    RETURN '99~Record Updated Successfully';
+  ELSIF iuact = 'D' THEN
+    EXECUTE format('DELETE FROM %I.tblseries WHERE cseriescode = $1 AND cseriestag = $2 AND cfinancialyear = $3 AND nfirmnumber = ANY ($4)', s)
+      USING icseriescode, icseriestag, icfinancialyear, firms;
+    RETURN '99~Record Deleted Successfully';
+  END IF;
+  RETURN 'ORA-20001: Unknown action ' || coalesce(iuact, '') || '.';
+END $$;
+CREATE PROCEDURE zensatro.sp_cdslvoucherseries(OUT oresult varchar, IN iuact varchar, IN icfirmnumber varchar, IN icseriescode varchar,
+  IN icseriesdescription varchar, IN icseriestag varchar, IN icseriesmonth varchar, IN icseriestype varchar, IN idseriesdate varchar,
+  IN inlastseriesno numeric, IN icbranchcode varchar, IN incorrelate numeric, IN icbankcode varchar, IN icfinancialyear varchar,
+  IN ioldcseriestag varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_series('dpcdsl', iuact, icfirmnumber, icseriescode, icseriesdescription, icseriestag, icseriesmonth,
+    icseriestype, idseriesdate, inlastseriesno, icbranchcode, incorrelate, icbankcode, icfinancialyear, ioldcseriestag);
+END $$;
+CREATE PROCEDURE zensatro.sp_nsdlvoucherseries(OUT oresult varchar, IN iuact varchar, IN icfirmnumber varchar, IN icseriescode varchar,
+  IN icseriesdescription varchar, IN icseriestag varchar, IN icseriesmonth varchar, IN icseriestype varchar, IN idseriesdate varchar,
+  IN inlastseriesno numeric, IN icbranchcode varchar, IN incorrelate numeric, IN icbankcode varchar, IN icfinancialyear varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  oresult := zensatro.save_dp_series('dpnsdl', iuact, icfirmnumber, icseriescode, icseriesdescription, icseriestag, icseriesmonth,
+    icseriestype, idseriesdate, inlastseriesno, icbranchcode, incorrelate, icbankcode, icfinancialyear, NULL);
+END $$;
