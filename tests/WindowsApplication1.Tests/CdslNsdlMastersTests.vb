@@ -441,21 +441,23 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
-    ''' <summary>The CDSL promoters master adds a client's promoter ISINs (its grid's rows go to the procedure as a file in the
-    ''' CDSL output folder, which the login takes from the cdslOutput variable), finds the client again with Browse and
-    ''' deletes its promoters.</summary>
-    <Fact>
-    Public Sub PromotersMasterAddsFindsAndDeletesAClientsPromoters()
-        Dim folder = Environment.GetEnvironmentVariable("cdslOutput")
-        Environment.SetEnvironmentVariable("cdslOutput", "/tmp/ccm/utl_file")
-        IO.Directory.CreateDirectory("/tmp/ccm/utl_file/cdsloutput")
+    ''' <summary>The promoters master (CDSL and NSDL) adds a client's promoter ISINs (its grid's rows go to the procedure as a file
+    ''' in the depository's output folder, which the login takes from the cdslOutput or NsdlOutput variable), finds the client
+    ''' again with Browse and deletes its promoters.</summary>
+    <Theory>
+    <InlineData("mnuCDSLPromotersMast", "dpcdsl", "ndpid", "cdslOutput", "cdsloutput", "1234567800000011")>
+    <InlineData("mnuNSDLPromotersMaster", "dpnsdl", "cdpid", "NsdlOutput", "nsdloutput", "10000011")>
+    Public Sub PromotersMasterAddsFindsAndDeletesAClientsPromoters(item As String, schema As String, dpId As String, variable As String, output As String, client As String)
+        Dim folder = Environment.GetEnvironmentVariable(variable)
+        Environment.SetEnvironmentVariable(variable, "/tmp/ccm/utl_file")
+        IO.Directory.CreateDirectory("/tmp/ccm/utl_file/" & output)
         IO.Directory.CreateDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput"))
-        Dim opened = OtherMastersTests.Opened("mnuCDSLPromotersMast", "frmCDSLPromotersDefMasters")
+        Dim opened = OtherMastersTests.Opened(item, "frmCDSLPromotersDefMasters")
         Try
             Dim screen = opened.Screen
             Press(screen, "Add")
-            OtherMastersTests.Member(screen, "chkCboEditFirmNo").Text = FirmDpId()
-            OtherMastersTests.Type(screen, "cTxtClientCode", "1234567800000011")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").Text = CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0))
+            OtherMastersTests.Type(screen, "cTxtClientCode", client)
             Dim isins As New DataTable
             isins.Columns.Add("ISINCode")
             isins.Columns.Add("ISINName")
@@ -463,16 +465,16 @@ Partial Public Class CdslNsdlMastersTests
             isins.Rows.Add("INE467B01029", "TCS LTD")
             OtherMastersTests.Member(screen, "GrConISINDetails").DataSource = isins
             Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
-            Assert.Equal({"INE002A01018", "INE467B01029"}, OtherMastersTests.Rows("select cisincode from dpcdsl.tblpromoters where cclientboid = '1234567800000011' and nfirmnumber = 1 order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+            Assert.Equal({"INE002A01018", "INE467B01029"}, OtherMastersTests.Rows("select cisincode from " & schema & ".tblpromoters where cclientboid = '" & client & "' and nfirmnumber = 1 order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
 
             OtherMastersTests.Type(screen, "cTxtClientName", "")
-            Press(screen, "Browse", pick:="1234567800000011")
+            Press(screen, "Browse", pick:=client)
             Assert.Equal("ANIL KAPOOR", OtherMastersTests.Member(screen, "cTxtClientName").Text)
             Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
-            Assert.Equal(0L, Count("select count(*) from dpcdsl.tblpromoters where cclientboid = '1234567800000011'"))
+            Assert.Equal(0L, Count("select count(*) from " & schema & ".tblpromoters where cclientboid = '" & client & "'"))
         Finally
             OtherMastersTests.Leave(opened)
-            Environment.SetEnvironmentVariable("cdslOutput", folder)
+            Environment.SetEnvironmentVariable(variable, folder)
         End Try
     End Sub
     ''' <summary>The branch master (CDSL and NSDL) adds a branch of a region of the firm, finds it again with Browse and deletes
