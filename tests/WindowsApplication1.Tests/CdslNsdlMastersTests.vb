@@ -504,6 +504,17 @@ Partial Public Class CdslNsdlMastersTests
             Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
             Assert.Equal(1L, Count("select count(*) from " & schema & ".tblbrmast where cbranchcode = 'BR1' and crocode = 'RB1' and cbranchcity = 'Mumbai' and nfirmnumber = 1"))
 
+            ' The same code again: the screen's code check refuses it before the save reaches the procedure.
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Member(screen, "leRegionCode").Properties.DataSource = regions
+            OtherMastersTests.Member(screen, "leRegionCode").EditValue = "RB1"
+            OtherMastersTests.Type(screen, "ctxtBranchCode", "BR1")
+            OtherMastersTests.Type(screen, "ctxtBranchName", "Andheri East Branch")
+            Assert.Equal({" Do You Want To Save ?   "}, Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblbrmast where cbranchcode = 'BR1'"))
+            OtherMastersTests.Doing(Sub() CObj(screen).ClearForm(New KeyEventArgs(Keys.Escape), Nothing))
+
             OtherMastersTests.Type(screen, "ctxtBranchName", "")
             Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
             Assert.Equal("Andheri Branch", OtherMastersTests.Member(screen, "ctxtBranchName").Text)
