@@ -443,7 +443,7 @@ Partial Public Class CdslNsdlMastersTests
     End Sub
     ''' <summary>The promoters master (CDSL and NSDL) adds a client's promoter ISINs (its grid's rows go to the procedure as a file
     ''' in the depository's output folder, which the login takes from the cdslOutput or NsdlOutput variable), finds the client
-    ''' again with Browse and deletes its promoters.</summary>
+    ''' again with Browse, changes them and deletes them.</summary>
     <Theory>
     <InlineData("mnuCDSLPromotersMast", "dpcdsl", "ndpid", "cdslOutput", "cdsloutput", "1234567800000011")>
     <InlineData("mnuNSDLPromotersMaster", "dpnsdl", "cdpid", "NsdlOutput", "nsdloutput", "10000011")>
@@ -470,6 +470,12 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Type(screen, "cTxtClientName", "")
             Press(screen, "Browse", pick:=client)
             Assert.Equal("ANIL KAPOOR", OtherMastersTests.Member(screen, "cTxtClientName").Text)
+            Press(screen, "Edit")
+            isins.Rows.RemoveAt(0)
+            OtherMastersTests.Member(screen, "GrConISINDetails").DataSource = isins
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal({"INE467B01029"}, OtherMastersTests.Rows("select cisincode from " & schema & ".tblpromoters where cclientboid = '" & client & "'").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+            Press(screen, "Browse", pick:=client)
             Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
             Assert.Equal(0L, Count("select count(*) from " & schema & ".tblpromoters where cclientboid = '" & client & "'"))
         Finally
