@@ -441,6 +441,7 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
     ''' <summary>The promoters master (CDSL and NSDL) adds a client's promoter ISINs (its grid's rows go to the procedure as a file
     ''' in the depository's output folder, which the login takes from the cdslOutput or NsdlOutput variable), finds the client
     ''' again with Browse, changes them and deletes them.</summary>
@@ -483,6 +484,7 @@ Partial Public Class CdslNsdlMastersTests
             Environment.SetEnvironmentVariable(variable, folder)
         End Try
     End Sub
+
     ''' <summary>The branch master (CDSL and NSDL) adds a branch of a region of the firm, finds it again with Browse and deletes
     ''' it, in the depository's own table. Its region look-up lists TORVEDOR's hidden getCDSLBranchMaster (7 and 8), so the
     ''' test gives it the firm's region as that list would.</summary>
