@@ -441,21 +441,24 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
-    ''' <summary>The CDSL promoters master adds a client's promoter ISINs (its grid's rows go to the procedure as a file in the
-    ''' CDSL output folder, which the login takes from the cdslOutput variable), finds the client again with Browse and
-    ''' deletes its promoters.</summary>
-    <Fact>
-    Public Sub PromotersMasterAddsFindsAndDeletesAClientsPromoters()
-        Dim folder = Environment.GetEnvironmentVariable("cdslOutput")
-        Environment.SetEnvironmentVariable("cdslOutput", "/tmp/ccm/utl_file")
-        IO.Directory.CreateDirectory("/tmp/ccm/utl_file/cdsloutput")
+
+    ''' <summary>The promoters master (CDSL and NSDL) adds a client's promoter ISINs (its grid's rows go to the procedure as a file
+    ''' in the depository's output folder, which the login takes from the cdslOutput or NsdlOutput variable), finds the client
+    ''' again with Browse, changes them and deletes them.</summary>
+    <Theory>
+    <InlineData("mnuCDSLPromotersMast", "dpcdsl", "ndpid", "cdslOutput", "cdsloutput", "1234567800000011")>
+    <InlineData("mnuNSDLPromotersMaster", "dpnsdl", "cdpid", "NsdlOutput", "nsdloutput", "10000011")>
+    Public Sub PromotersMasterAddsFindsAndDeletesAClientsPromoters(item As String, schema As String, dpId As String, variable As String, output As String, client As String)
+        Dim folder = Environment.GetEnvironmentVariable(variable)
+        Environment.SetEnvironmentVariable(variable, "/tmp/ccm/utl_file")
+        IO.Directory.CreateDirectory("/tmp/ccm/utl_file/" & output)
         IO.Directory.CreateDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmoutput"))
-        Dim opened = OtherMastersTests.Opened("mnuCDSLPromotersMast", "frmCDSLPromotersDefMasters")
+        Dim opened = OtherMastersTests.Opened(item, "frmCDSLPromotersDefMasters")
         Try
             Dim screen = opened.Screen
             Press(screen, "Add")
-            OtherMastersTests.Member(screen, "chkCboEditFirmNo").Text = FirmDpId()
-            OtherMastersTests.Type(screen, "cTxtClientCode", "1234567800000011")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").Text = CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0))
+            OtherMastersTests.Type(screen, "cTxtClientCode", client)
             Dim isins As New DataTable
             isins.Columns.Add("ISINCode")
             isins.Columns.Add("ISINName")
@@ -463,18 +466,25 @@ Partial Public Class CdslNsdlMastersTests
             isins.Rows.Add("INE467B01029", "TCS LTD")
             OtherMastersTests.Member(screen, "GrConISINDetails").DataSource = isins
             Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
-            Assert.Equal({"INE002A01018", "INE467B01029"}, OtherMastersTests.Rows("select cisincode from dpcdsl.tblpromoters where cclientboid = '1234567800000011' and nfirmnumber = 1 order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+            Assert.Equal({"INE002A01018", "INE467B01029"}, OtherMastersTests.Rows("select cisincode from " & schema & ".tblpromoters where cclientboid = '" & client & "' and nfirmnumber = 1 order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
 
             OtherMastersTests.Type(screen, "cTxtClientName", "")
-            Press(screen, "Browse", pick:="1234567800000011")
+            Press(screen, "Browse", pick:=client)
             Assert.Equal("ANIL KAPOOR", OtherMastersTests.Member(screen, "cTxtClientName").Text)
+            Press(screen, "Edit")
+            isins.Rows.RemoveAt(0)
+            OtherMastersTests.Member(screen, "GrConISINDetails").DataSource = isins
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
+            Assert.Equal({"INE467B01029"}, OtherMastersTests.Rows("select cisincode from " & schema & ".tblpromoters where cclientboid = '" & client & "'").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+            Press(screen, "Browse", pick:=client)
             Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
-            Assert.Equal(0L, Count("select count(*) from dpcdsl.tblpromoters where cclientboid = '1234567800000011'"))
+            Assert.Equal(0L, Count("select count(*) from " & schema & ".tblpromoters where cclientboid = '" & client & "'"))
         Finally
             OtherMastersTests.Leave(opened)
-            Environment.SetEnvironmentVariable("cdslOutput", folder)
+            Environment.SetEnvironmentVariable(variable, folder)
         End Try
     End Sub
+
     ''' <summary>The branch master (CDSL and NSDL) adds a branch of a region of the firm, finds it again with Browse and deletes
     ''' it, in the depository's own table. Its region look-up lists TORVEDOR's hidden getCDSLBranchMaster (7 and 8), so the
     ''' test gives it the firm's region as that list would.</summary>
@@ -501,6 +511,17 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Type(screen, "ntxtPinCode", "400058")
             Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
             Assert.Equal(1L, Count("select count(*) from " & schema & ".tblbrmast where cbranchcode = 'BR1' and crocode = 'RB1' and cbranchcity = 'Mumbai' and nfirmnumber = 1"))
+
+            ' The same code again: the screen's code check refuses it before the save reaches the procedure.
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Member(screen, "leRegionCode").Properties.DataSource = regions
+            OtherMastersTests.Member(screen, "leRegionCode").EditValue = "RB1"
+            OtherMastersTests.Type(screen, "ctxtBranchCode", "BR1")
+            OtherMastersTests.Type(screen, "ctxtBranchName", "Andheri East Branch")
+            Assert.Equal({" Do You Want To Save ?   "}, Press(screen, "Save"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblbrmast where cbranchcode = 'BR1'"))
+            OtherMastersTests.Doing(Sub() CObj(screen).ClearForm(New KeyEventArgs(Keys.Escape), Nothing))
 
             OtherMastersTests.Type(screen, "ctxtBranchName", "")
             Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
