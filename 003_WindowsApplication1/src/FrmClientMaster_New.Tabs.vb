@@ -42,7 +42,7 @@ Partial Public Class FrmClientMaster_New
     ''' The grids of the CDSL, NSDL and KRA tabs whose rows are kept with the client, with the columns the program's
     ''' own pieces give them: the CDSL POA holders and master POAs (frmPOAmodification.3.Designer), co-applicant
     ''' holders, nominees and their guardians (the queries of FrmClientMaster_New.53), the MICR bank details (.49), the
-    ''' NSDL POA, nominees, their guardians and coparceners (.57's setNSDLGrids) and the KRA directors
+    ''' NSDL POA, SMS numbers, nominees, their guardians and coparceners (.57's setNSDLGrids) and the KRA directors
     ''' (UsrOtherDetails2.2.Designer, with the two columns the load shows).
     ''' </summary>
     Private Function KeptGrids() As (Grid As DevExpress.XtraGrid.GridControl, Columns As String)()
@@ -71,6 +71,7 @@ Partial Public Class FrmClientMaster_New
             (loUsrNSDLDetails.grconnsdlnmguardian, "nomineedtid,nomineetype,clientcd,Percentage,mobileno,deletenominee,Nominee_name,Nominee_adr1,Nominee_adr2,Nominee_adr3," &
                 "Nominee_city,Nominee_state,Nominee_country,Nominee_PinCode,Nominee_rel,Nominee_minflag,Nominee_guardianflag,Nominee_G_name,Nominee_G_adr1,Nominee_G_adr2," &
                 "Nominee_G_adr3,Nominee_G_city,Nominee_G_state,Nominee_G_country,PANnumber_NomG"),
+            (loUsrNSDLDetails.grconnsdlsmsdetails, "nsdlsmsid,NSDLSMSMOBILENO,NSDLSMSDELETEFLAG"),
             (loUsrNSDLDetails.grconnsdlcoparcener, "nsdlcopspid,DELETE,NSDLCOPDECCD,NSDLCOPNAME,NSDLCOPPER,NSDLCOPDECSTATUS,NSDLCOPR1,NSDLCOPR2,NSDLCOPR3,NSDLCOPCITY,NSDLCOPSTATECD," &
                 "NSDLCOPPINCODE,NSDLCOPCONTRY,NSDLCOPDOB,NSDLCOPNATIONALTY,NSDLCOPOCCASIONAGE,NSDLCOPPHNO,NSDLCOPHPNO,NSDLCOPFAXBNO,NSDLCOPFAXRNO,NSDLCOPEMAIL,NSDLDEACTMODE"),
             (loUsrKRADetails.grConkradirector, "NHOLDER,NTRANSACTION,CUPDATECODE,CDINUID,CEIDNUMBER,CADDITIONALPAN,CADDITIONALNAME,CRELATIONSHIPDESC,CPEPSTATUSDESC,CRELATIONSHIPCODE," &
