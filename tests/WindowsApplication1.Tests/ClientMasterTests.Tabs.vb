@@ -81,9 +81,9 @@ Partial Public Class ClientMasterTests
         End Try
     End Sub
 
-    ''' <summary>On a Branch login (through the service's host) a client saved with a field on another tab is found
-    ''' again through the browse list (Ctrl+E): its record and its tabs' fields come as the rows of the service's
-    ''' cursor call (ExecuteProcedureTemp).</summary>
+    ''' <summary>On a Branch login (through the service's host) a client saved with a field and a grid row on other tabs
+    ''' is found again through the browse list (Ctrl+E): its record and its tabs' fields and rows come as the rows of
+    ''' the service's cursor call (ExecuteProcedureTemp).</summary>
     <Fact>
     Public Sub BranchLoginFindsTheSavedClientWithItsTabs()
         Dim loginType = Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
@@ -107,12 +107,14 @@ Partial Public Class ClientMasterTests
                 Assert.Equal({"Browse : Client Master"}, Press(screen, Keys.Control Or Keys.E, "T22BRF"))
                 Assert.Equal("MEERA IYER", Member(Of Control)(screen, "ctxtclientname").Text)
                 Field(screen, "loUsrKRADetails", "ctxtfhkraposcode").Text = "POS22"
+                AddRow(screen, "loUsrNSDLDetails", "grvwnsdlpoadet", "nsdlpoaname", "POA22")
                 Assert.Equal({"Client T22BRF Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
                 Press(screen, Keys.Control Or Keys.N)
                 Press(screen, Keys.Escape)
                 Press(screen, Keys.Control Or Keys.E, "T22BRF")
                 Assert.Equal("T22BRF", Member(Of Control)(screen, "ctxtClientCode").Text)
                 Assert.Equal("POS22", Field(screen, "loUsrKRADetails", "ctxtfhkraposcode").Text)
+                Assert.Equal({"POA22"}, Rows(screen, "loUsrNSDLDetails", "grvwnsdlpoadet", "nsdlpoaname"))
             Finally
                 If menu IsNot Nothing Then Close(screen, menu)
                 loginType.SetValue(Nothing, 0)
