@@ -41,7 +41,8 @@ Partial Public Class FrmClientMaster_New
     ''' <summary>
     ''' The grids of the CDSL, NSDL and KRA tabs whose rows are kept with the client, with the columns the program's
     ''' own pieces give them: the CDSL POA holders and master POAs (frmPOAmodification.3.Designer), co-applicant
-    ''' holders, nominees and their guardians (the queries of FrmClientMaster_New.53), the MICR bank details (.49), the
+    ''' holders, nominees and their guardians (the queries of FrmClientMaster_New.53), the MICR bank details, SMS options,
+    ''' fees, BO AS names, freezes, UCCs and HUF coparceners (the queries of .49), the
     ''' NSDL POA, SMS numbers, nominees, their guardians and coparceners (.57's setNSDLGrids) and the KRA directors
     ''' (UsrOtherDetails2.2.Designer, with the two columns the load shows).
     ''' </summary>
@@ -64,6 +65,12 @@ Partial Public Class FrmClientMaster_New
                 "COAppISDCode,COAppPhoneMobile,COApplicantIDPAN,COApplicantCOstateid,COApplicantCOstate,COApplicantHDLId,COApplicantCITuin,COApplicantdob,COApplicantphone," &
                 "COApplicantemail,COApplicantsrn1,COApplicantldphn1,COApplicantmob1,COApplicantemail1,COApplicantsrn2,COApplicantldphn2,COApplicantmob2,COApplicantemail2"),
             (loUsrCDSLDetails.grConcdslmicrbankdetails, "CDSL_MICRDETAILULD,CDSL_MICRID,CDSL_MICR,CDSL_MICRSTATUS,CDSL_CANCELLEDCHEQUESTAYSECURE,CDSL_SEQ,CDSL_SEQNO"),
+            (loUsrCDSLDetails.grconcdslsmsoptions, "EBS_SMSSENDING,NO,EBS_SMSUPDFLAG,CDSL_BENNUMBER,ebs_seq,BENNAME"),
+            (loUsrCDSLDetails.grConcdslfeesdetails, "EBS_FEE_NAME,EBS_FEE_RATEAMT,EBS_SEQ,EBS_SEQNO,EBS_FROMDT,EBS_TODT"),
+            (loUsrCDSLDetails.grConcdslboasnames, "CDSL_NAME,CDSL_SEQ,CDSL_MODIFIEDDATE"),
+            (loUsrCDSLDetails.grConCdslfreeze, "CDSL_BENACSUB,CDSL_FREEZEREEZE"),
+            (loUsrCDSLDetails.grconUCCDetails, "CDSL_UCCNO,CDSL_UCCRECEIVEDFLAG,CDSL_SEQ,CDSL_SEQNO,CDSL_INACTIVEFDT,CDSL_INACTIVEEDT"),
+            (loUsrCDSLDetails.grConCDSLHUFCoparceners, "CDSL_HUFCOHOLDERNAME,CDSL_HUFCOHOLDERPANNO,CDSL_HUFCOHOLDERDOB,CDSL_SEQ,CDSL_SEQNO"),
             (loUsrNSDLDetails.grConnsdlpoadet, "nsdlpoaspid,NSDLPOADELETE,nsdlpoaname,nsdlpoapincode,nsdlpoatelno,nsdlpoaemail,nsdlpoahoboId,PoaSpId,del,IIT_Status"),
             (loUsrNSDLDetails.grconnsdlclnomineedt, "nomineedtid,nomineetype,clientcd,Percentage,mobileno,deletenominee,Nominee_name,Nominee_adr1,Nominee_adr2,Nominee_adr3," &
                 "Nominee_city,Nominee_state,Nominee_country,Nominee_PinCode,Nominee_rel,Nominee_minflag,Nominee_guardianflag,Nominee_G_name,Nominee_G_adr1,Nominee_G_adr2," &

@@ -578,13 +578,16 @@ Partial Public Class ClientMasterTests
     End Sub
 
     ''' <summary>The CDSL, NSDL and KRA tabs' grids (the CDSL POA holders, master POAs, co-applicant holders, nominees,
-    ''' their guardians, MICR bank details, the NSDL POA, SMS numbers, nominees, guardians, coparceners, the KRA directors) take rows on a new client (Ctrl+N), are kept
+    ''' their guardians, MICR bank details, SMS options, fees, BO AS names, freezes, UCCs, HUF coparceners, the NSDL POA, SMS numbers, nominees, guardians, coparceners, the KRA directors) take rows on a new client (Ctrl+N), are kept
     ''' by the save (Ctrl+S) and shown again when the client is found (Ctrl+E), where a change adds a row; the next new
     ''' client starts with them empty.</summary>
     <Fact>
     Public Sub TabGridsAreSavedAndFoundAgain()
         Dim grids = {("loUsrCDSLDetails", "grvwcdslholder", "cclientname"), ("loUsrCDSLDetails", "grvwcdslholderdt", "COApplicantHolderName"),
                      ("loUsrCDSLDetails", "grvwcdslnmguardian", "GuardianName"), ("loUsrCDSLDetails", "grvwcdslmicrbankdetails", "CDSL_MICR"),
+                     ("loUsrCDSLDetails", "grVwcdslsmsinfo", "BENNAME"), ("loUsrCDSLDetails", "grvwcdslfeesdetails", "EBS_FEE_NAME"),
+                     ("loUsrCDSLDetails", "grvwcdslboasnames", "CDSL_NAME"), ("loUsrCDSLDetails", "grvwcdslfreeze", "CDSL_BENACSUB"),
+                     ("loUsrCDSLDetails", "grvwUCCDetails", "CDSL_UCCNO"), ("loUsrCDSLDetails", "grvwCDSLHUFCoparceners", "CDSL_HUFCOHOLDERNAME"),
                      ("loUsrNSDLDetails", "grvwnsdlpoadet", "nsdlpoaname"), ("loUsrCDSLDetails", "grvwcdslmasterpoa", "CPOAID"),
                      ("loUsrNSDLDetails", "grvwnsdlclnomineedt", "Nominee_name"), ("loUsrNSDLDetails", "grvwnsdlnmguardian", "Nominee_G_name"),
                      ("loUsrNSDLDetails", "grvwnsdlcoparcener", "NSDLCOPNAME"), ("loUsrNSDLDetails", "grvwnsdlsmsdetails", "NSDLSMSMOBILENO"),
@@ -610,7 +613,7 @@ Partial Public Class ClientMasterTests
             Press(screen, Keys.Escape)
             Assert.All(grids, Sub(g) Assert.Equal(0, Grid(screen, g.Item1, g.Item2).RowCount))
             Press(screen, Keys.Control Or Keys.E, "T22GRD")
-            For Each g In grids.Take(10)
+            For Each g In grids.Take(grids.Length - 2)
                 Assert.Equal({"A " & g.Item3}, Rows(screen, g.Item1, g.Item2, g.Item3))
             Next
             Assert.Equal({"A NomineeName/", "B/40"}, Rows(screen, "loUsrCDSLDetails", "grvwcdslnominee", "NomineeName", "NomineeShareAlloc"))
