@@ -578,7 +578,7 @@ Partial Public Class ClientMasterTests
     End Sub
 
     ''' <summary>The CDSL, NSDL and KRA tabs' grids (the CDSL POA holders, master POAs, co-applicant holders, nominees,
-    ''' their guardians, MICR bank details, SMS options, fees, BO AS names, freezes, UCCs, HUF coparceners, the NSDL POA, SMS numbers, nominees, guardians, coparceners, the KRA directors) take rows on a new client (Ctrl+N), are kept
+    ''' their guardians, MICR bank details, SMS options, fees, BO AS names, freezes, automatic e-mails, UCCs, HUF coparceners, the NSDL POA, SMS numbers, nominees, guardians, coparceners, the KRA directors) take rows on a new client (Ctrl+N), are kept
     ''' by the save (Ctrl+S) and shown again when the client is found (Ctrl+E), where a change adds a row; the next new
     ''' client starts with them empty.</summary>
     <Fact>
@@ -586,7 +586,7 @@ Partial Public Class ClientMasterTests
         Dim grids = {("loUsrCDSLDetails", "grvwcdslholder", "cclientname"), ("loUsrCDSLDetails", "grvwcdslholderdt", "COApplicantHolderName"),
                      ("loUsrCDSLDetails", "grvwcdslnmguardian", "GuardianName"), ("loUsrCDSLDetails", "grvwcdslmicrbankdetails", "CDSL_MICR"),
                      ("loUsrCDSLDetails", "grVwcdslsmsinfo", "BENNAME"), ("loUsrCDSLDetails", "grvwcdslfeesdetails", "EBS_FEE_NAME"),
-                     ("loUsrCDSLDetails", "grvwcdslboasnames", "CDSL_NAME"), ("loUsrCDSLDetails", "grvwcdslfreeze", "CDSL_BENACSUB"),
+                     ("loUsrCDSLDetails", "grvwcdslboasnames", "CDSL_NAME"), ("loUsrCDSLDetails", "grvwcdslfreeze", "CDSL_BENACSUB"), ("loUsrCDSLDetails", "grvwcdslautoemail", "CDSL_AUTOEMAIL"),
                      ("loUsrCDSLDetails", "grvwUCCDetails", "CDSL_UCCNO"), ("loUsrCDSLDetails", "grvwCDSLHUFCoparceners", "CDSL_HUFCOHOLDERNAME"),
                      ("loUsrNSDLDetails", "grvwnsdlpoadet", "nsdlpoaname"), ("loUsrCDSLDetails", "grvwcdslmasterpoa", "CPOAID"),
                      ("loUsrNSDLDetails", "grvwnsdlclnomineedt", "Nominee_name"), ("loUsrNSDLDetails", "grvwnsdlnmguardian", "Nominee_G_name"),
