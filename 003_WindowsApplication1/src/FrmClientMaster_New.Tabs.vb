@@ -42,7 +42,7 @@ Partial Public Class FrmClientMaster_New
     ''' The grids of the CDSL, NSDL and KRA tabs whose rows are kept with the client, with the columns the program's
     ''' own pieces give them: the CDSL POA holders and master POAs (frmPOAmodification.3.Designer), co-applicant
     ''' holders, nominees and their guardians (the queries of FrmClientMaster_New.53), the MICR bank details, SMS options,
-    ''' fees, BO AS names, freezes, automatic e-mails, UCCs and HUF coparceners (the queries of .49), the
+    ''' fees, BO AS names, freezes, automatic e-mails, exchange CM IDs, UCCs and HUF coparceners (the queries of .49), the
     ''' NSDL POA, SMS numbers, nominees, their guardians and coparceners (.57's setNSDLGrids) and the KRA directors
     ''' (UsrOtherDetails2.2.Designer, with the two columns the load shows).
     ''' </summary>
@@ -70,6 +70,8 @@ Partial Public Class FrmClientMaster_New
             (loUsrCDSLDetails.grConcdslboasnames, "CDSL_NAME,CDSL_SEQ,CDSL_MODIFIEDDATE"),
             (loUsrCDSLDetails.grConCdslfreeze, "CDSL_BENACSUB,CDSL_FREEZEREEZE"),
             (loUsrCDSLDetails.grconcdslautoemail, "CDSL_SERVICETYPE,CDSL_SETUPFLAG,CDSL_EMAILFLAG,CDSL_AUTOEMAIL,SPL"),
+            (loUsrCDSLDetails.grconcdslexchCMID, "CDSL_DPID,CDSL_BOID,CDSL_EXCHCODE,CDSL_SETTLEMENTNO,CDSL_SERIESGROUP,CDSL_SCRIPCODE,CDSL_HOLDFROMDT,CDSL_EXPIRYDT,CDSL_HOLDTODT," &
+                "CDSL_HOLDREL,CDSL_CMID"),
             (loUsrCDSLDetails.grconUCCDetails, "CDSL_UCCNO,CDSL_UCCRECEIVEDFLAG,CDSL_SEQ,CDSL_SEQNO,CDSL_INACTIVEFDT,CDSL_INACTIVEEDT"),
             (loUsrCDSLDetails.grConCDSLHUFCoparceners, "CDSL_HUFCOHOLDERNAME,CDSL_HUFCOHOLDERPANNO,CDSL_HUFCOHOLDERDOB,CDSL_SEQ,CDSL_SEQNO"),
             (loUsrNSDLDetails.grConnsdlpoadet, "nsdlpoaspid,NSDLPOADELETE,nsdlpoaname,nsdlpoapincode,nsdlpoatelno,nsdlpoaemail,nsdlpoahoboId,PoaSpId,del,IIT_Status"),

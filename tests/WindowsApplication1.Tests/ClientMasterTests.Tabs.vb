@@ -578,15 +578,17 @@ Partial Public Class ClientMasterTests
     End Sub
 
     ''' <summary>The CDSL, NSDL and KRA tabs' grids (the CDSL POA holders, master POAs, co-applicant holders, nominees,
-    ''' their guardians, MICR bank details, SMS options, fees, BO AS names, freezes, automatic e-mails, UCCs, HUF coparceners, the NSDL POA, SMS numbers, nominees, guardians, coparceners, the KRA directors) take rows on a new client (Ctrl+N), are kept
-    ''' by the save (Ctrl+S) and shown again when the client is found (Ctrl+E), where a change adds a row; the next new
-    ''' client starts with them empty.</summary>
+    ''' their guardians, MICR bank details, SMS options, fees, BO AS names, freezes, automatic e-mails, exchange CM IDs,
+    ''' UCCs, HUF coparceners, the NSDL POA, SMS numbers, nominees, guardians, coparceners, the KRA directors) take rows
+    ''' on a new client (Ctrl+N), are kept by the save (Ctrl+S) and shown again when the client is found (Ctrl+E), where
+    ''' a change adds a row; the next new client starts with them empty.</summary>
     <Fact>
     Public Sub TabGridsAreSavedAndFoundAgain()
         Dim grids = {("loUsrCDSLDetails", "grvwcdslholder", "cclientname"), ("loUsrCDSLDetails", "grvwcdslholderdt", "COApplicantHolderName"),
                      ("loUsrCDSLDetails", "grvwcdslnmguardian", "GuardianName"), ("loUsrCDSLDetails", "grvwcdslmicrbankdetails", "CDSL_MICR"),
                      ("loUsrCDSLDetails", "grVwcdslsmsinfo", "BENNAME"), ("loUsrCDSLDetails", "grvwcdslfeesdetails", "EBS_FEE_NAME"),
                      ("loUsrCDSLDetails", "grvwcdslboasnames", "CDSL_NAME"), ("loUsrCDSLDetails", "grvwcdslfreeze", "CDSL_BENACSUB"), ("loUsrCDSLDetails", "grvwcdslautoemail", "CDSL_AUTOEMAIL"),
+                     ("loUsrCDSLDetails", "grvwcdslexchCMID", "CDSL_CMID"),
                      ("loUsrCDSLDetails", "grvwUCCDetails", "CDSL_UCCNO"), ("loUsrCDSLDetails", "grvwCDSLHUFCoparceners", "CDSL_HUFCOHOLDERNAME"),
                      ("loUsrNSDLDetails", "grvwnsdlpoadet", "nsdlpoaname"), ("loUsrCDSLDetails", "grvwcdslmasterpoa", "CPOAID"),
                      ("loUsrNSDLDetails", "grvwnsdlclnomineedt", "Nominee_name"), ("loUsrNSDLDetails", "grvwnsdlnmguardian", "Nominee_G_name"),
@@ -597,6 +599,8 @@ Partial Public Class ClientMasterTests
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu(menu, "MastInfo", shown)
         Try
+            ' The exchange CM ID grid opens on New while the client's SMS trust is ticked.
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrCDSLDetails", "chkCDSLSMSTrust").Checked = True)
             Press(screen, Keys.Control Or Keys.N)
             Member(Of Control)(screen, "ctxtClientCode").Text = "T22GRD"
             Field(screen, "loUsrGenInfo", "ctxtGenfirstname").Text = "RAVI"
