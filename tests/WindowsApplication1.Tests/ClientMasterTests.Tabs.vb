@@ -81,9 +81,9 @@ Partial Public Class ClientMasterTests
         End Try
     End Sub
 
-    ''' <summary>On a Branch login (through the service's host) a client saved with a field on another tab is found
-    ''' again through the browse list (Ctrl+E): its record and its tabs' fields come as the rows of the service's
-    ''' cursor call (ExecuteProcedureTemp).</summary>
+    ''' <summary>On a Branch login (through the service's host) a client saved with a field and a grid row on other tabs
+    ''' is found again through the browse list (Ctrl+E): its record and its tabs' fields and rows come as the rows of
+    ''' the service's cursor call (ExecuteProcedureTemp).</summary>
     <Fact>
     Public Sub BranchLoginFindsTheSavedClientWithItsTabs()
         Dim loginType = Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
@@ -107,12 +107,14 @@ Partial Public Class ClientMasterTests
                 Assert.Equal({"Browse : Client Master"}, Press(screen, Keys.Control Or Keys.E, "T22BRF"))
                 Assert.Equal("MEERA IYER", Member(Of Control)(screen, "ctxtclientname").Text)
                 Field(screen, "loUsrKRADetails", "ctxtfhkraposcode").Text = "POS22"
+                AddRow(screen, "loUsrNSDLDetails", "grvwnsdlpoadet", "nsdlpoaname", "POA22")
                 Assert.Equal({"Client T22BRF Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
                 Press(screen, Keys.Control Or Keys.N)
                 Press(screen, Keys.Escape)
                 Press(screen, Keys.Control Or Keys.E, "T22BRF")
                 Assert.Equal("T22BRF", Member(Of Control)(screen, "ctxtClientCode").Text)
                 Assert.Equal("POS22", Field(screen, "loUsrKRADetails", "ctxtfhkraposcode").Text)
+                Assert.Equal({"POA22"}, Rows(screen, "loUsrNSDLDetails", "grvwnsdlpoadet", "nsdlpoaname"))
             Finally
                 If menu IsNot Nothing Then Close(screen, menu)
                 loginType.SetValue(Nothing, 0)
@@ -576,22 +578,29 @@ Partial Public Class ClientMasterTests
     End Sub
 
     ''' <summary>The CDSL, NSDL and KRA tabs' grids (the CDSL POA holders, master POAs, co-applicant holders, nominees,
-    ''' their guardians, MICR bank details, the NSDL POA, nominees, guardians, coparceners, the KRA directors) take rows on a new client (Ctrl+N), are kept
-    ''' by the save (Ctrl+S) and shown again when the client is found (Ctrl+E), where a change adds a row; the next new
-    ''' client starts with them empty.</summary>
+    ''' their guardians, MICR bank details, SMS options, fees, BO AS names, freezes, automatic e-mails, exchange CM IDs,
+    ''' UCCs, HUF coparceners, the NSDL POA, SMS numbers, nominees, guardians, coparceners, the KRA directors) take rows
+    ''' on a new client (Ctrl+N), are kept by the save (Ctrl+S) and shown again when the client is found (Ctrl+E), where
+    ''' a change adds a row; the next new client starts with them empty.</summary>
     <Fact>
     Public Sub TabGridsAreSavedAndFoundAgain()
         Dim grids = {("loUsrCDSLDetails", "grvwcdslholder", "cclientname"), ("loUsrCDSLDetails", "grvwcdslholderdt", "COApplicantHolderName"),
                      ("loUsrCDSLDetails", "grvwcdslnmguardian", "GuardianName"), ("loUsrCDSLDetails", "grvwcdslmicrbankdetails", "CDSL_MICR"),
+                     ("loUsrCDSLDetails", "grVwcdslsmsinfo", "BENNAME"), ("loUsrCDSLDetails", "grvwcdslfeesdetails", "EBS_FEE_NAME"),
+                     ("loUsrCDSLDetails", "grvwcdslboasnames", "CDSL_NAME"), ("loUsrCDSLDetails", "grvwcdslfreeze", "CDSL_BENACSUB"), ("loUsrCDSLDetails", "grvwcdslautoemail", "CDSL_AUTOEMAIL"),
+                     ("loUsrCDSLDetails", "grvwcdslexchCMID", "CDSL_CMID"),
+                     ("loUsrCDSLDetails", "grvwUCCDetails", "CDSL_UCCNO"), ("loUsrCDSLDetails", "grvwCDSLHUFCoparceners", "CDSL_HUFCOHOLDERNAME"),
                      ("loUsrNSDLDetails", "grvwnsdlpoadet", "nsdlpoaname"), ("loUsrCDSLDetails", "grvwcdslmasterpoa", "CPOAID"),
                      ("loUsrNSDLDetails", "grvwnsdlclnomineedt", "Nominee_name"), ("loUsrNSDLDetails", "grvwnsdlnmguardian", "Nominee_G_name"),
-                     ("loUsrNSDLDetails", "grvwnsdlcoparcener", "NSDLCOPNAME"),
+                     ("loUsrNSDLDetails", "grvwnsdlcoparcener", "NSDLCOPNAME"), ("loUsrNSDLDetails", "grvwnsdlsmsdetails", "NSDLSMSMOBILENO"),
                      ("loUsrCDSLDetails", "grvwcdslnominee", "NomineeName"), ("loUsrKRADetails", "grvwkradirector", "CADDITIONALNAME")}
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu(menu, "MastInfo", shown)
         Try
+            ' The exchange CM ID grid opens on New while the client's SMS trust is ticked.
+            LoginTests.Answering(Sub() Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "loUsrCDSLDetails", "chkCDSLSMSTrust").Checked = True)
             Press(screen, Keys.Control Or Keys.N)
             Member(Of Control)(screen, "ctxtClientCode").Text = "T22GRD"
             Field(screen, "loUsrGenInfo", "ctxtGenfirstname").Text = "RAVI"
@@ -608,7 +617,7 @@ Partial Public Class ClientMasterTests
             Press(screen, Keys.Escape)
             Assert.All(grids, Sub(g) Assert.Equal(0, Grid(screen, g.Item1, g.Item2).RowCount))
             Press(screen, Keys.Control Or Keys.E, "T22GRD")
-            For Each g In grids.Take(9)
+            For Each g In grids.Take(grids.Length - 2)
                 Assert.Equal({"A " & g.Item3}, Rows(screen, g.Item1, g.Item2, g.Item3))
             Next
             Assert.Equal({"A NomineeName/", "B/40"}, Rows(screen, "loUsrCDSLDetails", "grvwcdslnominee", "NomineeName", "NomineeShareAlloc"))
