@@ -17,7 +17,9 @@ if ! pg_lsclusters -h | grep -q '^15 \+main '; then
   $SUDO pg_createcluster 15 main >/dev/null
 fi
 CONF=/etc/postgresql/15/main/conf.d/ccm.conf
-SETTINGS=$(printf "listen_addresses = '127.0.0.1'\nport = 5432")
+# The client's tests log in and open screens hundreds of times in one process, and the connections the program's
+# code leaves open close only when they are collected: at times some 180 are open at once, over the default 100.
+SETTINGS=$(printf "listen_addresses = '127.0.0.1'\nport = 5432\nmax_connections = 300")
 if [ "$(cat "$CONF" 2>/dev/null)" != "$SETTINGS" ]; then
   echo "$SETTINGS" | $SUDO tee "$CONF" >/dev/null
   if pg_lsclusters -h | grep -q '^15 \+main .* online'; then $SUDO pg_ctlcluster 15 main restart; fi
