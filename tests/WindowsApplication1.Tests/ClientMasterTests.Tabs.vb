@@ -396,8 +396,7 @@ Partial Public Class ClientMasterTests
     ''' service's settings given (its address, user and the password of its client certificate, panverify.pfx beside the
     ''' program; no setting of this program gives them): it posts the user and PAN signed with the certificate, keeps the
     ''' verified PAN's details (tblpanverifydet), says so and lists them. A PAN the service does not know shows the
-    ''' service's reason (tblpanreturncode). Then its copy of the name as per PAN into the KRA tab stops: it names
-    ''' goFrmClientMaster_New, which no file sets to the open client master.</summary>
+    ''' service's reason (tblpanreturncode).</summary>
     <Fact>
     Public Sub PanCheckKeepsTheVerifiedPanAndShowsItsDetails()
         Dim general = Program.GetType("WindowsApplication1.generalmodule")
