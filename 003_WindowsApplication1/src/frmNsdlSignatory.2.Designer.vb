@@ -64,4 +64,8 @@ Partial Class frmNsdlSignatory
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents grconNsdlSignatory As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwNsdlSignatory As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PictureEdit1 As DevExpress.XtraEditors.PictureEdit
 End Class

@@ -1,0 +1,37 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' Group A1-holder-move: of its screens only the NSDL corporate signatories (frmNsdlSignatory, its .2 version) builds; the
+' CDSL holder move and its modification tabs stay out (README). Opened after the HO login as the client master's NSDL
+' tab opens it (UsrNSDLDetails.11: the client's common number, then shown over the tab), against the local database
+' (db/133_holder_move.sql: client 3301 with two signatories). Needs an X display.
+Public Class HolderMoveTests
+    Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    <Fact>
+    Public Sub NsdlSignatoryListsTheClientsSignatoriesAndShowsTheClickedOnesSignature()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim screen As New WindowsApplication1.frmNsdlSignatory With {.pncommonclientnumber = 3301}
+        Try
+            Dim shown = OtherMastersTests.Doing(Sub() screen.Show(menu))
+            Assert.True(shown.Count = 0, String.Join(" | ", shown))
+            Assert.Equal("Corporate Signatures", screen.Text)
+            Dim view As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, "grvwNsdlSignatory")
+            Dim names = Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, "CSIGNATORYNAME"))).ToList()
+            Assert.Equal({"ANIL MEHTA", "RITA DESAI"}, names.OrderBy(Function(n) n))
+            Assert.Equal("Signatory Name", view.Columns("CSIGNATORYNAME").Caption)
+
+            view.FocusedRowHandle = names.IndexOf("RITA DESAI")
+            shown = OtherMastersTests.Doing(Sub() screen.GetType().GetMethod("grvwNsdlSignatory_RowCellClick", Any).Invoke(screen, {view, Nothing}))
+            Assert.True(shown.Count = 0, String.Join(" | ", shown))
+            Dim picture As DevExpress.XtraEditors.PictureEdit = OtherMastersTests.Member(screen, "PictureEdit1")
+            ' her signature is the blue picture, his the black one
+            Assert.Equal(Drawing.Color.FromArgb(0, 0, 255).ToArgb(), New Drawing.Bitmap(picture.Image).GetPixel(0, 0).ToArgb())
+        Finally
+            screen.Dispose()
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+        End Try
+    End Sub
+End Class
