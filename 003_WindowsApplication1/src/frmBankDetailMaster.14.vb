@@ -209,7 +209,7 @@ Partial Public Class frmBankDetailMaster
         End Try
     End Sub
 
-    Private Sub grVwldbankdetails_ShowingEditor(sender As Object, e As ComponentModel.CancelEventArgs) Handles grVwldbankdetails.ShowingEditor
+    Private Sub grVwldbankdetails_ShowingEditor(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles grVwldbankdetails.ShowingEditor
         Dim pnFocus As Integer
         Try
             pnFocus = grVwldbankdetails.FocusedRowHandle

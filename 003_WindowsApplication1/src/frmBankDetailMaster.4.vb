@@ -26,7 +26,7 @@ Partial Public Class frmBankDetailMaster
     ''' asks to confirm. It then posts to InsertUpdate.aspx and, if requested, to
     ''' UpdateDefaultBank.aspx, and returns the form to view mode.
     ''' </summary>
-    Private Sub ctx_PerformClick() Handles Me.ca2a07def930318e14af2647b78d3b665
+    Private Sub ctx_PerformClick() Handles Me.RaiseCSave
         Try
             grVwldbankdetails.CloseEditor()
             grvwMFBankDetails.CloseEditor()

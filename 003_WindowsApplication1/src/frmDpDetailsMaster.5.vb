@@ -23,7 +23,7 @@ Partial Public Class frmDpDetailsMaster
 
 #Region "updatechanged state"
 
-    Private Sub frmDpDetailsMaster_ERDM() Handles Me.ERDM
+    Private Sub frmDpDetailsMaster_ERDM() Handles Me.RefreshDpDetails
 
         Try
 
@@ -65,7 +65,7 @@ Partial Public Class frmDpDetailsMaster
 
 #Region "Savechanges"
 
-    Private Sub frmDpDetailsMaster_SaveChanges() Handles Me.SaveChanges
+    Private Sub frmDpDetailsMaster_SaveChanges() Handles Me.SaveDpDetails
 
         Dim ceoddiagnosticmsg As String
         Dim x As Integer
