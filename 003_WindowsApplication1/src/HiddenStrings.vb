@@ -196,4 +196,16 @@ Namespace Global
             Return StringTable.GetString(n)
         End Function
     End Class
+    ''' <summary>frmDpDetailsMaster reads its column names and SQL as Traceability.getFixText(n): the string at offset n.</summary>
+    Public NotInheritable Class Traceability
+        Public Shared Function getFixText(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
+    ''' <summary>frmDpDetailsMaster reads its messages and SQL as ICAR.getMessage(n): the string at offset n.</summary>
+    Public NotInheritable Class ICAR
+        Public Shared Function getMessage(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
 End Namespace
