@@ -191,7 +191,7 @@ Partial Public Class frmBankDetailMaster
         End If
     End Sub
     '----------------------------------------------------------------------------------------------------------
-    Private Sub frmBankDetailMaster_ExitForm() Handles Me.ExitForm
+    Private Sub frmBankDetailMaster_ExitForm() Handles Me.RaiseCClose
         Try
             ' Answering No changes nothing, and the form stays open.
             If XtraMessageBox.Show("Do you want to close this form?", "Close - " & Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then
