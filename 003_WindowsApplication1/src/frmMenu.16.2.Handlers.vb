@@ -37,18 +37,6 @@ Partial Public Class frmMenu
         mnuDPS9ClientImport.Enabled = False
     End Sub
 
-    Private Sub mnudpmodification_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudpmodification.ItemClick
-        Dim lcMenuName As String = "DPMODIFY"
-        Dim lcSpecname As String = ""
-
-        If Not Checkrole(lcMenuName, lcSpecname) Then
-            Exit Sub
-        End If
-        frmDpDetailsMaster.MdiParent = Me
-        frmDpDetailsMaster.Show()
-        mnudpmodification.Enabled = False
-    End Sub
-
     Private Sub mnudpclientimport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudpclientimport.ItemClick
         Dim lcMenuName As String = "DPCLIENTIMPORT"
         Dim lcSpecname As String = ""

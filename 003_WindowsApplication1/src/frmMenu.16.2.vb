@@ -205,4 +205,16 @@ Partial Public Class frmMenu
         frmBulkSubBrokerage.Show()
         mnuSubBrokVariation.Enabled = False
     End Sub
+
+    Private Sub mnudpmodification_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudpmodification.ItemClick
+        Dim lcMenuName As String = "DPMODIFY"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        frmDpDetailsMaster.MdiParent = Me
+        frmDpDetailsMaster.Show()
+        mnudpmodification.Enabled = False
+    End Sub
 End Class

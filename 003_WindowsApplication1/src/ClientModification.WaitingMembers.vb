@@ -1,0 +1,60 @@
+' The event types that frmBankDetailMaster, frmAddressChangeMaster and frmNomineeDetails (group
+' A1-client-modification) declare and no file holds; out of the build with those screens.
+Partial Public Class frmBankDetailMaster
+    ' The screen's events carry no values: their handlers and RaiseEvent calls take no arguments.
+    Public Delegate Sub BankEvent1EventHandler()
+    Public Delegate Sub BankEvent2EventHandler()
+    Public Delegate Sub BankEvent3EventHandler()
+    Public Delegate Sub BankEvent4EventHandler()
+    Public Delegate Sub BankEvent5EventHandler()
+    Public Delegate Sub BankEvent6EventHandler()
+    Private Delegate Sub DeleteRecordEventHandler()
+    Private Delegate Sub MakeEnableDisableEventHandler()
+    Private Delegate Sub SaveRecordEventHandler()
+    Private Delegate Sub CancelRecordEventHandler()
+    Private Delegate Sub ExitFormEventHandler()
+    Private Delegate Sub FillHistoryEventHandler()
+    Public Delegate Sub RaiseCaddEventHandler()
+    Public Delegate Sub RaiseCSaveEventHandler()
+    Public Delegate Sub RaiseCeditEventHandler()
+    Public Delegate Sub RaiseCCancelEventHandler()
+    Public Delegate Sub RaiseCCloseEventHandler()
+    Public Delegate Sub RaiseCHelpEventHandler()
+    Private Event ChangeRequested()
+End Class
+
+Partial Public Class frmAddressChangeMaster
+    ' The screen's events carry no values: their handlers and RaiseEvent calls take no arguments.
+    Public Delegate Sub CustomEvent1EventHandler()
+    Public Delegate Sub CustomEvent2EventHandler()
+    Public Delegate Sub CustomEvent3EventHandler()
+    Public Delegate Sub CustomEvent4EventHandler()
+    Public Delegate Sub CustomEvent5EventHandler()
+    Public Delegate Sub CustomEvent6EventHandler()
+    Private Delegate Sub GotoFirstRecordRequestedEventHandler()
+    Private Delegate Sub ToolbarActionAEventHandler()
+    Private Delegate Sub ToolbarActionBEventHandler()
+    Private Delegate Sub BrowseRequestedEventHandler()
+    Private Delegate Sub CloseRequestedEventHandler()
+    Private Delegate Sub ToolbarActionCEventHandler()
+    Private Event SaveClick()
+End Class
+
+Partial Public Class frmNomineeDetails
+    ' The screen's events carry no values: their handlers and RaiseEvent calls take no arguments.
+    Private Delegate Sub EditValueChangedEventHandler()
+    Private Delegate Sub FocusedRowChangedEventHandler()
+    Private Delegate Sub GridLookUp_ValidatingEventHandler()
+    Private Delegate Sub RepoCheckedit_StateEventHandler()
+    Private Delegate Sub RepoDate_ValidatingEventHandler()
+    Private Delegate Sub RepoGridLookup_StateEventHandler()
+    Public Delegate Sub NomineeAddEventHandler()
+    Public Delegate Sub NomineeEditEventHandler()
+    Public Delegate Sub NomineeSaveEventHandler()
+    Public Delegate Sub NomineeFindEventHandler()
+    Public Delegate Sub NomineeCancelEventHandler()
+    Private Event NomineeSearch()
+    Private Event NomineeTransmit()
+    Private Event TransmitClicked()
+    Private Event CloseRequested()
+End Class
