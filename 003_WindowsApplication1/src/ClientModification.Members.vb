@@ -33,3 +33,36 @@ Partial Public Class frmDpDetailsMaster
         End Get
     End Property
 End Class
+
+Partial Public Class frmBankDetailMaster
+    ' The screen's events carry no values: their handlers and RaiseEvent calls take no arguments.
+    Public Delegate Sub BankEvent1EventHandler()
+    Public Delegate Sub BankEvent2EventHandler()
+    Public Delegate Sub BankEvent3EventHandler()
+    Public Delegate Sub BankEvent4EventHandler()
+    Public Delegate Sub BankEvent5EventHandler()
+    Public Delegate Sub BankEvent6EventHandler()
+    Private Delegate Sub DeleteRecordEventHandler()
+    Private Delegate Sub MakeEnableDisableEventHandler()
+    Private Delegate Sub SaveRecordEventHandler()
+    Private Delegate Sub CancelRecordEventHandler()
+    Private Delegate Sub ExitFormEventHandler()
+    Private Delegate Sub FillHistoryEventHandler()
+    Public Delegate Sub RaiseCaddEventHandler()
+    Public Delegate Sub RaiseCSaveEventHandler()
+    Public Delegate Sub RaiseCeditEventHandler()
+    Public Delegate Sub RaiseCCancelEventHandler()
+    Public Delegate Sub RaiseCCloseEventHandler()
+    Public Delegate Sub RaiseCHelpEventHandler()
+    Private Event ChangeRequested()
+End Class
+
+Partial Public Class frmBankDetailMaster
+    ' The menu item that opens the screen, as frmBankDetailMaster.24 gives it under another program's name for frmMenu
+    ' (frmHome); that piece waits.
+    Public ReadOnly Property Menu As DevExpress.XtraBars.BarButtonItem Implements IMenuDetails.Menu
+        Get
+            Return frmMenu.mnuldBankModification
+        End Get
+    End Property
+End Class

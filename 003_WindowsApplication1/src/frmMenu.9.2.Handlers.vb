@@ -51,13 +51,6 @@ Partial Public Class frmMenu
         mnuInOutMaster.Enabled = False
     End Sub
 
-    Private Sub mnuldBankModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBankModification.ItemClick
-        MainformDisplay()
-        frmBankDetailMaster.MdiParent = Me
-        frmBankDetailMaster.Show()
-        mnuldBankModification.Enabled = False
-    End Sub
-
     Private Sub mnumodificationLet_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnumodificationLet.ItemClick
         ' MainformDisplay is not called here. All four letter menu items are disabled together
         ' while this shared instance is open. pnMenuIndex is set before Show.

@@ -417,4 +417,10 @@ Partial Public Class frmMenu
         mnuldrefmast.Enabled = False
     End Sub
 
+    Private Sub mnuldBankModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBankModification.ItemClick
+        MainformDisplay()
+        frmBankDetailMaster.MdiParent = Me
+        frmBankDetailMaster.Show()
+        mnuldBankModification.Enabled = False
+    End Sub
 End Class

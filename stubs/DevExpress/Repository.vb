@@ -638,7 +638,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public Overrides Function GetDisplayText(value As Object) As String
-            Return If(ListSource.SameValue(value, ValueChecked), "Checked", "Unchecked")
+            Return If(ListSource.SameValue(value, ValueChecked), DisplayValueChecked, DisplayValueUnchecked)
         End Function
 
         Public Overrides Function CreateEditor() As BaseEdit
@@ -648,6 +648,10 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event CheckStateChanged As EventHandler
         ' The value an editor made from this item starts at (the client master's load sets it).
         Public Property EditValue As Object
+        ' The text a cell shows for each check state (the bank modification's firm grid sets them).
+        Public Property DisplayValueChecked As String = "Checked"
+        Public Property DisplayValueUnchecked As String = "Unchecked"
+        Public Property DisplayValueGrayed As String
     End Class
 
     Public Class RepositoryItemPictureEdit

@@ -5,9 +5,11 @@ Imports Xunit
 ' opens them for the seeded user after the HO login, against the local database. Needs an X display.
 Partial Public Class ClientModificationTests
 
-    ''' <summary>DP Details Modification opens frmDpDetailsMaster through its handler's role check, once, as an MDI child.</summary>
-    <Fact>
-    Public Sub DpModificationMenuItemOpensItsScreen()
+    ''' <summary>The menu item opens its screen through its handler's own checks, once, as an MDI child.</summary>
+    <Theory>
+    <InlineData("mnudpmodification", "frmDpDetailsMaster")>
+    <InlineData("mnuldBankModification", "frmBankDetailMaster")>
+    Public Sub ModificationMenuItemOpensItsScreen(menuItem As String, screen As String)
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
@@ -18,7 +20,7 @@ Partial Public Class ClientModificationTests
         Try
             Dim shown = LoginTests.Answering(Sub()
                                                  menu.Show()
-                                                 Dim item = CType(menu.GetType().GetField("_mnudpmodification", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(menu), DevExpress.XtraBars.BarItem)
+                                                 Dim item = CType(menu.GetType().GetField("_" & menuItem, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(menu), DevExpress.XtraBars.BarItem)
                                                  item.PerformClick()
                                                  Application.DoEvents()
                                                  opened = menu.MdiChildren.SingleOrDefault()
@@ -26,7 +28,7 @@ Partial Public Class ClientModificationTests
                                                  itemEnabled = item.Enabled
                                              End Sub)
             Assert.True(wasShown, String.Join(" | ", shown))
-            Assert.Equal("frmDpDetailsMaster", opened.GetType().Name)
+            Assert.Equal(screen, opened.GetType().Name)
             Assert.False(itemEnabled)
         Finally
             LoginTests.Answering(Sub()
