@@ -3,7 +3,6 @@ Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraGrid.Views.Grid
 Imports CCMService.Common
 Imports TORVEDOR.Common
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmCyteVoforInstclient
     Inherits DevExpress.XtraEditors.XtraForm
 

@@ -71,21 +71,6 @@ Partial Public Class frmMenu
         FrmMailMergeNewRichedit.Show()
     End Sub
 
-    Private Sub mnuldclbrokchange_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokchange.ItemClick
-        Dim lcmenuname As String = "ClientBrokMaker"
-        Dim lcformName As String = "Client Brokerage Slab Maker"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            FrmCyteVoforInstclient.MdiParent = Me
-            FrmCyteVoforInstclient.Show()
-            mnuldclbrokchange.Enabled = False
-        End If
-    End Sub
 
     Private Sub mnulduccregistration_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulduccregistration.ItemClick
         Dim lcmenuname As String = "RalsaRioRegistration"

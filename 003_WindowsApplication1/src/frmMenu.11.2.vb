@@ -504,4 +504,20 @@ Partial Public Class frmMenu
         FrmLDCompanyMaster.Show()
         mnuldcompany.Enabled = False
     End Sub
+
+    Private Sub mnuldclbrokchange_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldclbrokchange.ItemClick
+        Dim lcmenuname As String = "ClientBrokMaker"
+        Dim lcformName As String = "Client Brokerage Slab Maker"
+        Dim lcview As Boolean
+
+        lcview = CheckRole(lcmenuname, lcformName)
+        If lcview = False Then
+            Exit Sub
+        Else
+            Call MainformDisplay()
+            FrmCyteVoforInstclient.MdiParent = Me
+            FrmCyteVoforInstclient.Show()
+            mnuldclbrokchange.Enabled = False
+        End If
+    End Sub
 End Class

@@ -449,6 +449,8 @@ Namespace DevExpress.XtraGrid.Columns
                 End If
             End Set
         End Property
+        ''' <summary>The format of the column's value in its group rows.</summary>
+        Public ReadOnly Property GroupFormat As New FormatInfo
     End Class
 
     Public Class GridColumnCollection
