@@ -366,6 +366,7 @@ Partial Public Class FrmCyteVoforInstclient
     ''' the grid lookups and the branch list for the new firm.
     ''' </summary>
     Private Sub ccboFirmnumber_Validated(sender As Object, e As EventArgs) Handles ccboFirmnumber.Validated
+        ctxtFirmnumber.Text = ccboFirmnumber.Text
         ccboBranch.Enabled = True
         ccbofamily.Enabled = True
         Rdgrprecselection.Enabled = True

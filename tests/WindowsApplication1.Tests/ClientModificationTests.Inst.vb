@@ -42,4 +42,57 @@ Partial Public Class ClientModificationTests
             button.Enabled = True
         End Try
     End Sub
+    ''' <summary>The brokerage change: Refresh without a client shows the screen's message; with the firm chosen and the
+    ''' client INST01 (db/123_client_modification_inst.sql) it loads the client's brokerage set into the five grids.</summary>
+    <Fact>
+    Public Sub InstBrokerageChangeLoadsTheClientsBrokerage()
+        Dim menu = InstLoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
+        Try
+            LoginTests.Answering(Sub() button.PerformClick())
+            Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "FrmCyteVoforInstclient")
+            Dim ctl = Function(name As String) CType(f.GetType().GetProperty(name, InstAny).GetValue(f), Object)
+            ctl("ccboFirmnumber").Text = "1"
+            InstInvoke(f, "ccboFirmnumber_Validated")
+            ctl("Rdgrprecselection").SelectedIndex = 0
+            Dim refresh As DevExpress.XtraEditors.SimpleButton = ctl("cmdRefresh")
+            ' The screen's own message (Select Client Code) under its caption.
+            Assert.Equal({"ZENSATRO - " & f.Text}, LoginTests.Answering(Sub() refresh.PerformClick()))
+            ctl("ctxtldclientcode").Text = "INST01"
+            InstInvoke(f, "ctxtldclientcode_Validated")
+            Assert.Equal("INSTITUTION ONE FUND", ctl("lblclientname").Text)
+            For Each kind In {"jobbingbrok|cjobbingbrokcode|NSE|JB01", "jobbingbrok|cjobbingbrokcode|BSE|JB02", "deliverybrok|cdeliverybrokcode|NSE|DB01",
+                              "turnover|cturnoverbrokcode|NSE|TB01", "extracharges|cextrachargescode|NSE|EC01", "carrybrok|ccarrybrokcode|NSE|CB01"}
+                Dim k = kind.Split("|"c)
+                InstExecute("INSERT INTO zensatro.tblstcildcl" & k(0) & " (cldowncode, cfirmnumber, cexchcode, cbooktype, cgroupcode, nprouctcode, " & k(1) &
+                            ", dvalidupto, dmodifieddate, cmaker, nbroktransactionno) VALUES ('INST01', '1', '" & k(2) & "', 'N', 'G1', 1, '" & k(3) & "', date '2030-03-31', now(), 'CCMADMIN', 0)")
+            Next
+            Dim refreshing = LoginTests.Answering(Sub() refresh.PerformClick())
+            Assert.DoesNotContain("ZENSATRO - " & f.Text, refreshing)
+            Dim rows = Function(grid As String) CType(CType(ctl(grid), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            Assert.Equal({"JB02", "JB01"}, rows("grconldjobbingbrokerage").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("BROKCODE"))).ToArray())
+            Assert.Equal("DB01", rows("grconlddeliverybrokerage").Rows(0)("BROKCODE"))
+            Assert.Equal("TB01", rows("grconldturnoverbrokerage").Rows(0)("BROKCODE"))
+            Assert.Equal("EC01", rows("grconldextrabrokerage").Rows(0)("BROKCODE"))
+            Assert.Equal("CB01", rows("grconldcarryforwardbrokerage").Rows(0)("BROKCODE"))
+            Assert.True(CType(ctl("cmdSave"), Control).Enabled)
+        Finally
+            For Each kind In {"jobbingbrok", "deliverybrok", "turnover", "extracharges", "carrybrok"}
+                InstExecute("DELETE FROM zensatro.tblstcildcl" & kind & " WHERE cldowncode = 'INST01'")
+            Next
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            button.Enabled = True
+        End Try
+    End Sub
+
+    ''' <summary>Runs the program's LD_Execute on the test's own rows.</summary>
+    Private Shared Sub InstExecute(sql As String)
+        InstProgram.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", InstAny).Invoke(Nothing, {sql})
+    End Sub
+
+    Private Shared Sub InstInvoke(f As Form, handler As String)
+        LoginTests.Answering(Sub() f.GetType().GetMethod(handler, InstAny).Invoke(f, {f, EventArgs.Empty}))
+    End Sub
 End Class
