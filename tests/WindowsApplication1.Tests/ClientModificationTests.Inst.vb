@@ -9,10 +9,14 @@ Partial Public Class ClientModificationTests
     Private Const InstAny As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static
 
     ''' <summary>Logs in as frmLogin does and gives frmMenu, the default instance the screens name.</summary>
-    Private Shared Function InstLoggedInMenu() As WindowsApplication1.frmMenu
+    Private Shared Function InstLoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            Assert.Empty(LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()))
+            Assert.Empty(LoginTests.Answering(Sub()
+                                                  ok = login.OnLoginLoad()
+                                                  If branch Then InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 1)
+                                                  ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                              End Sub))
             Assert.True(ok)
         End Using
         Dim forms = InstProgram.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", InstAny).GetValue(Nothing)
@@ -43,12 +47,18 @@ Partial Public Class ClientModificationTests
         End Try
     End Sub
     ''' <summary>The brokerage change: Refresh without a client shows the screen's message; with the firm chosen and the
-    ''' client INST01 (db/123_client_modification_inst.sql) it loads the client's brokerage set into the five grids.</summary>
-    <Fact>
-    Public Sub InstBrokerageChangeLoadsTheClientsBrokerage()
-        Dim menu = InstLoggedInMenu()
-        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
+    ''' client INST01 (db/123_client_modification_inst.sql) it loads the client's brokerage set into the five grids; on a
+    ''' Branch login its queries go through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub InstBrokerageChangeLoadsTheClientsBrokerage(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu As WindowsApplication1.frmMenu = Nothing
+        Dim button As DevExpress.XtraBars.BarItem = Nothing
         Try
+            menu = InstLoggedInMenu(branch)
+            button = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
             LoginTests.Answering(Sub() button.PerformClick())
             Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "FrmCyteVoforInstclient")
             Dim ctl = Function(name As String) CType(f.GetType().GetProperty(name, InstAny).GetValue(f), Object)
@@ -80,10 +90,17 @@ Partial Public Class ClientModificationTests
             For Each kind In {"jobbingbrok", "deliverybrok", "turnover", "extracharges", "carrybrok"}
                 InstExecute("DELETE FROM zensatro.tblstcildcl" & kind & " WHERE cldowncode = 'INST01'")
             Next
-            For Each f In menu.MdiChildren
-                f.Dispose()
-            Next
-            button.Enabled = True
+            If menu IsNot Nothing Then
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+            End If
+            If button IsNot Nothing Then button.Enabled = True
+            InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            If host IsNot Nothing Then
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                host.Dispose()
+            End If
         End Try
     End Sub
 
