@@ -1,0 +1,115 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The client modifications of institutional clients (group A1-client-modification, helper h23b's part): each menu
+' item opens its screen for the seeded user after an HO login, through the menu handler's own checks, and the
+' brokerage change loads the brokerage set for a client. Needs the local database and an X display.
+Partial Public Class ClientModificationTests
+    Private Shared ReadOnly InstProgram As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
+    Private Const InstAny As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static
+
+    ''' <summary>Logs in as frmLogin does and gives frmMenu, the default instance the screens name.</summary>
+    Private Shared Function InstLoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            Assert.Empty(LoginTests.Answering(Sub()
+                                                  ok = login.OnLoginLoad()
+                                                  If branch Then InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 1)
+                                                  ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                              End Sub))
+            Assert.True(ok)
+        End Using
+        Dim forms = InstProgram.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", InstAny).GetValue(Nothing)
+        Dim menu As WindowsApplication1.frmMenu = forms.GetType().GetProperty("frmMenu", InstAny).GetValue(forms)
+        menu.Show()
+        Application.DoEvents()
+        Return menu
+    End Function
+
+    <Theory>
+    <InlineData("mnuldclbrokchange", "FrmCyteVoforInstclient")>
+    Public Sub InstMenuItemOpensItsScreen(item As String, screen As String)
+        Dim menu = InstLoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, InstAny).GetValue(menu)
+        Try
+            Dim shown = LoginTests.Answering(Sub()
+                                                 button.PerformClick()
+                                                 Application.DoEvents()
+                                             End Sub)
+            Dim opened = menu.MdiChildren.Where(Function(f) f.GetType().Name = screen).ToList()
+            Assert.True(opened.Count = 1, String.Join(" | ", shown))
+            Assert.True(opened(0).Visible)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            button.Enabled = True
+        End Try
+    End Sub
+    ''' <summary>The brokerage change: Refresh without a client shows the screen's message; with the firm chosen and the
+    ''' client INST01 (db/123_client_modification_inst.sql) it loads the client's brokerage set into the five grids; on a
+    ''' Branch login its queries go through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub InstBrokerageChangeLoadsTheClientsBrokerage(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu As WindowsApplication1.frmMenu = Nothing
+        Dim button As DevExpress.XtraBars.BarItem = Nothing
+        Try
+            menu = InstLoggedInMenu(branch)
+            button = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
+            LoginTests.Answering(Sub() button.PerformClick())
+            Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "FrmCyteVoforInstclient")
+            Dim ctl = Function(name As String) CType(f.GetType().GetProperty(name, InstAny).GetValue(f), Object)
+            ctl("ccboFirmnumber").Text = "1"
+            InstInvoke(f, "ccboFirmnumber_Validated")
+            ctl("Rdgrprecselection").SelectedIndex = 0
+            Dim refresh As DevExpress.XtraEditors.SimpleButton = ctl("cmdRefresh")
+            ' The screen's own message (Select Client Code) under its caption.
+            Assert.Equal({"ZENSATRO - " & f.Text}, LoginTests.Answering(Sub() refresh.PerformClick()))
+            ctl("ctxtldclientcode").Text = "INST01"
+            InstInvoke(f, "ctxtldclientcode_Validated")
+            Assert.Equal("INSTITUTION ONE FUND", ctl("lblclientname").Text)
+            For Each kind In {"jobbingbrok|cjobbingbrokcode|NSE|JB01", "jobbingbrok|cjobbingbrokcode|BSE|JB02", "deliverybrok|cdeliverybrokcode|NSE|DB01",
+                              "turnover|cturnoverbrokcode|NSE|TB01", "extracharges|cextrachargescode|NSE|EC01", "carrybrok|ccarrybrokcode|NSE|CB01"}
+                Dim k = kind.Split("|"c)
+                InstExecute("INSERT INTO zensatro.tblstcildcl" & k(0) & " (cldowncode, cfirmnumber, cexchcode, cbooktype, cgroupcode, nprouctcode, " & k(1) &
+                            ", dvalidupto, dmodifieddate, cmaker, nbroktransactionno) VALUES ('INST01', '1', '" & k(2) & "', 'N', 'G1', 1, '" & k(3) & "', date '2030-03-31', now(), 'CCMADMIN', 0)")
+            Next
+            Dim refreshing = LoginTests.Answering(Sub() refresh.PerformClick())
+            Assert.DoesNotContain("ZENSATRO - " & f.Text, refreshing)
+            Dim rows = Function(grid As String) CType(CType(ctl(grid), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            Assert.Equal({"JB02", "JB01"}, rows("grconldjobbingbrokerage").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("BROKCODE"))).ToArray())
+            Assert.Equal("DB01", rows("grconlddeliverybrokerage").Rows(0)("BROKCODE"))
+            Assert.Equal("TB01", rows("grconldturnoverbrokerage").Rows(0)("BROKCODE"))
+            Assert.Equal("EC01", rows("grconldextrabrokerage").Rows(0)("BROKCODE"))
+            Assert.Equal("CB01", rows("grconldcarryforwardbrokerage").Rows(0)("BROKCODE"))
+            Assert.True(CType(ctl("cmdSave"), Control).Enabled)
+        Finally
+            For Each kind In {"jobbingbrok", "deliverybrok", "turnover", "extracharges", "carrybrok"}
+                InstExecute("DELETE FROM zensatro.tblstcildcl" & kind & " WHERE cldowncode = 'INST01'")
+            Next
+            If menu IsNot Nothing Then
+                For Each f In menu.MdiChildren
+                    f.Dispose()
+                Next
+            End If
+            If button IsNot Nothing Then button.Enabled = True
+            InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            If host IsNot Nothing Then
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                host.Dispose()
+            End If
+        End Try
+    End Sub
+
+    ''' <summary>Runs the program's LD_Execute on the test's own rows.</summary>
+    Private Shared Sub InstExecute(sql As String)
+        InstProgram.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", InstAny).Invoke(Nothing, {sql})
+    End Sub
+
+    Private Shared Sub InstInvoke(f As Form, handler As String)
+        LoginTests.Answering(Sub() f.GetType().GetMethod(handler, InstAny).Invoke(f, {f, EventArgs.Empty}))
+    End Sub
+End Class
