@@ -644,5 +644,26 @@ Partial Class UsrOtherDetails2
     Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents layctrllocationchange As DevExpress.XtraLayout.LayoutControlGroup
     Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ctxtldadarnumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lelduccclientcategory As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leStockNriCategory As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leldinternetsoftwareprovider As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents txtDealercode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtSubgroup As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtFamilyname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSubgroupname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDealername As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem12 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents ctxtldinternettradingclient As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grvwkradirector As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents txtBranchcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtFamilycode As DevExpress.XtraEditors.TextEdit
 
 End Class

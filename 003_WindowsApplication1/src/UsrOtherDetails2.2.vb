@@ -4,7 +4,6 @@ Imports DevExpress.XtraEditors
 Partial Public Class UsrOtherDetails2
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Friend WithEvents ctxtldinternettradingclient As DevExpress.XtraEditors.TextEdit
 
     Private Sub ctxtldinternettradingclient_Validating(sender As Object, e As CancelEventArgs) Handles ctxtldinternettradingclient.Validating
         ' Blank or whitespace-only text leaves the field without any warning.

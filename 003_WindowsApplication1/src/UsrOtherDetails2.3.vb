@@ -4,7 +4,6 @@ Imports DevExpress.XtraGrid.Views.Base
 Partial Public Class UsrOtherDetails2
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Friend WithEvents grvwkradirector As DevExpress.XtraGrid.Views.Grid.GridView
 
     ''' <summary>
     ''' Checks the cell being left, which is e.PrevFocusedColumn, for the focused row.

@@ -8,8 +8,6 @@ Imports TORVEDOR.ZensaTroBl
 Partial Public Class UsrOtherDetails2
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Friend WithEvents txtBranchcode As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtFamilycode As DevExpress.XtraEditors.TextEdit
 
     Private Sub grvwkradirector_ShowingEditor(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles grvwkradirector.ShowingEditor
         ' While mCucat is empty this handler leaves e.Cancel untouched, so the grid's own editing

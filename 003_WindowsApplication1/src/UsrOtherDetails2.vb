@@ -10,23 +10,6 @@ Partial Class UsrOtherDetails2
     ''' Client-details panel: fills the category, NRI stock category and ISP lookups and checks the
     ''' DAR number on validation.
     ''' </summary>
-    Friend WithEvents ctxtldadarnumber As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents lelduccclientcategory As DevExpress.XtraEditors.LookUpEdit
-    Friend WithEvents leStockNriCategory As DevExpress.XtraEditors.LookUpEdit
-    Friend WithEvents leldinternetsoftwareprovider As DevExpress.XtraEditors.LookUpEdit
-    Friend WithEvents txtDealercode As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
-    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents txtSubgroup As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents LayoutControlItem9 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents txtFamilyname As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtSubgroupname As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtDealername As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents LayoutControlItem11 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents LayoutControlItem12 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
 
     Private Sub lelduccclientcategory_HandleCreated(sender As Object, e As EventArgs) Handles lelduccclientcategory.HandleCreated
         Dim wSql As String = ""

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class UsrUserDefined
+Partial Public Class UsrUserDefined
     Inherits DevExpress.XtraEditors.XtraUserControl
 
     Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl

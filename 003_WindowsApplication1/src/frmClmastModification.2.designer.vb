@@ -15,10 +15,6 @@ Partial Class frmClmastModification
     Public Shared poaExist As Boolean = False 'Changed - 14.06.2018 - LDSTARTnew
     Public Shared proxyExist As Boolean = False
     Public Shared MarginExist As Boolean = False
-    Public Shared poachkentry As String = EncodedStrings.Decode(2134) 'Changed - 14.06.2018 - LDSTARTnew
-    Public Shared proxychkentry As String = EncodedStrings.Decode(2134)
-    Public Shared Marginchkentry As String = EncodedStrings.Decode(2134)
-    Public Shared MarginMoneychkentry As String = EncodedStrings.Decode(2134)  'Changed - 14.06.2018 - LDEND
     Public Shared moOtherdetailsdatatable As System.Data.DataTable = Nothing 'CB-PROMAXEKYC  -234 - PROMAXEKYC - CHANGED -19.05.2023 -START 
     Public Shared CurrentClientCode As String = String.Empty
     Public Shared CurrentLdCodeNo As String = String.Empty
@@ -112,30 +108,7 @@ Partial Class frmClmastModification
     Friend repoText2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
     Friend repoGridLookUp5 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Friend repoGridLookUp6 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Friend WithEvents repotxtkraname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkraadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkraadd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkraadd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkrapin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkracity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkraotherstate As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkradesignation As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkramobileno As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkraemailid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkranameasperpan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkrapan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkrauid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents repotxtkraeid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
 
-    Public Sub New()
-        InitializeComponent()
-        InitializeControls()
-    End Sub
 
-    <System.Diagnostics.DebuggerNonUserCode()>
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing AndAlso components IsNot Nothing Then components.Dispose()
-        MyBase.Dispose(disposing)
-    End Sub
 
 End Class

@@ -149,11 +149,6 @@ Partial Public Class frmClmastModification
         End If
     End Sub
 
-    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles cmdchangedata.Click
-        Dim lousr As New frmPcrChangesDetails
-        lousr.ShowDialog(Me)
-    End Sub
-
     Private Sub tabCtrlUploadDoc_DoubleClick(sender As Object, e As EventArgs) Handles tabCtrlUploadDoc.DoubleClick
         Try
             Dim lcStr As String = ""

@@ -42,7 +42,7 @@ Partial Public Class frmClmastModification
         End Set
     End Property
 
-    Private WithEvents moCcmTooltip As CCMToolTip = Nothing
+    Private WithEvents moCcmTooltip As CCMToolTipCtrl = Nothing
     Private moLDToolBar As New LDToolBar
     Private moDataTable As New DataTable
     Private moblanktable As New DataTable

@@ -14,7 +14,6 @@ Imports System.IO.StringReader
 Imports DevExpress.XtraEditors
 Imports System.Text
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmClmastModification
     Inherits DevExpress.XtraEditors.XtraForm
 
@@ -95,7 +94,6 @@ Partial Public Class frmClmastModification
     ''' default to Public, so the value is open to any caller, and it is Nothing until set. Because
     ''' it is typed as Object, callers must cast the value before using it.
     ''' </summary>
-    Property pEConDietSeg() As Object
 
 
 End Class

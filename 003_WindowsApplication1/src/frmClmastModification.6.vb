@@ -18,7 +18,6 @@ Partial Public Class frmClmastModification
     Private moSegOpenDatatable As DataTable
     Private moSegMarginDatatable As DataTable
     Private moDPDataTable As DataTable
-    Private moBankDetailsdatatable As DataTable
     Private moConnDataTable As DataTable
     Private moNomineeDatatable As DataTable
     Private moProxyDatatable As DataTable

@@ -97,6 +97,20 @@ Partial Class frmClmastModification
     Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
     Friend WithEvents chkLocationChange As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents repotxtkraname As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraadd1 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraadd2 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraadd3 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkrapin As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkracity As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraotherstate As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkradesignation As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkramobileno As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraemailid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkranameasperpan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkrapan As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkrauid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents repotxtkraeid As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
 
     Private mdtTable1 As System.Data.DataTable
     Private mdtTable2 As System.Data.DataTable
@@ -151,8 +165,6 @@ Partial Class frmClmastModification
     Private PictureEdit1 As DevExpress.XtraEditors.PictureEdit
     Private msValue19 As String
     Private msValue20 As String
-    Public lnmaxamount As Long
-    Public lnminamount As Long
     Public moaddressconDataTable As System.Data.DataTable
     Private mdtTable3 As System.Data.DataTable
     Private mdtTable4 As System.Data.DataTable
@@ -182,6 +194,7 @@ Partial Class frmClmastModification
     Private mdsData As System.Data.DataSet
     Private mdtTable12 As System.Data.DataTable
     Private mdtTable13 As System.Data.DataTable
+    Private moBankDetailsdatatable As DataTable
     Friend repoKraCombo1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
     Friend repoKraCombo2 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
     Friend repoKraGridLookUp1 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit

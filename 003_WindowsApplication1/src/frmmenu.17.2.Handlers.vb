@@ -140,12 +140,6 @@ Partial Public Class frmMenu
         mnuNSDLPOAmod.Enabled = False
     End Sub
 
-    Private Sub mnuclmastmodification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclmastmodification.ItemClick
-        frmClmastModification.MdiParent = Me
-        frmClmastModification.Show()
-        mnuclmastmodification.Enabled = False
-    End Sub
-
     Private Sub mnuUTIExportUIDDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTIExportUIDDetails.ItemClick
         Dim pnAction As String = "EXPUTIUIDDETAILS"
         Dim pnReason As String = ""

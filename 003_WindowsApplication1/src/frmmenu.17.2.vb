@@ -85,6 +85,12 @@ Partial Public Class frmMenu
         oExcel.ShowDialog(Me)
     End Sub
 
+    Private Sub mnuclmastmodification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclmastmodification.ItemClick
+        frmClmastModification.MdiParent = Me
+        frmClmastModification.Show()
+        mnuclmastmodification.Enabled = False
+    End Sub
+
     Private Sub mnuSetDummyFields_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSetDummyFields.ItemClick
         MainformDisplay()
         frmSSLDummydisable.MdiParent = Me

@@ -1,4 +1,4 @@
-Partial Class usrAddressDetails
+Partial Public Class usrAddressDetails
     Inherits DevExpress.XtraEditors.XtraUserControl
 
     <System.Diagnostics.DebuggerStepThrough()>

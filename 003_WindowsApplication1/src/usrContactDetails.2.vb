@@ -167,7 +167,7 @@ Public Class usrContactDetails
             End If
         End If
     End Sub
-    Private Sub ctxtStdCode_Properties_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxtStdCode.Properties.Validating
+    Private Sub ctxtStdCode_Properties_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxtStdCode.Validating
         ' STD codes made only of zeros, from 1 to 4 digits, are refused.
         If ctxtStdCode.Text.ToString.Trim = "0" Or ctxtStdCode.Text.ToString.Trim = "00" Or ctxtStdCode.Text.ToString.Trim = "000" Or ctxtStdCode.Text.ToString.Trim = "0000" Then
             XtraMessageBox.Show("Invalid STD Code", "ZENSATRO - Validation")

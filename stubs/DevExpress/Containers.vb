@@ -725,6 +725,9 @@ Namespace DevExpress.XtraTab
             Owner?.Pages.TabPages.Clear()
             MyBase.ClearItems()
         End Sub
+        Public Overloads Function Add() As XtraTabPage
+            Return Add("")
+        End Function
     End Class
 
     Public Class TabPageChangedEventArgs

@@ -465,6 +465,16 @@ Namespace DevExpress.XtraEditors.Controls
             Return -1
         End Function
     End Class
+
+    ''' <summary>Shows one of its images at a time, filling the control; Images holds them.</summary>
+    Public Class ImageSlider
+        Inherits System.Windows.Forms.PictureBox
+        Public ReadOnly Property Images As New System.Collections.ObjectModel.ObservableCollection(Of System.Drawing.Image)
+        Public Sub New()
+            SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+            AddHandler Images.CollectionChanged, Sub() Image = If(Images.Count > 0, Images(0), Nothing)
+        End Sub
+    End Class
 End Namespace
 
 Namespace DevExpress.XtraEditors.Mask

@@ -214,6 +214,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property ShowGroupExpandCollapseButtons As Boolean = True
         Public Property AllowCellMerge As Boolean
         Public Property ShowButtonMode As Integer
+        Public Property AllowHtmlDrawGroups As Boolean
     End Class
 
     Public Class OptionsCustomization
