@@ -1,6 +1,6 @@
 -- The client's query procedure (003, LDconnection.LD_DataSet and LD_DataTable): it receives the statement as the hex
 -- of its bytes, runs it and hands back its rows as a cursor, with "99~" as the status the client checks. The
--- statements are Oracle SQL: Oracle's SYSDATE becomes orafce's oracle.sysdate() and ROWNUM = n / <= n / < n a
+-- statements are Oracle SQL: a name over a link (ldbo.X@cmldlink) is the name, Oracle's SYSDATE becomes orafce's oracle.sysdate() and ROWNUM = n / <= n / < n a
 -- LIMIT, as the Oracle stand-in does for the SQL it sends itself.
 CREATE PROCEDURE zensatro.sp_executequery(OUT ocurprofile refcursor, IN icquery text, IN icuser varchar, OUT oresult varchar)
 LANGUAGE plpgsql AS $$
@@ -9,6 +9,7 @@ DECLARE
   lim text;
 BEGIN
   q := regexp_replace(q, '(?<![\w.])sysdate\M(?!\s*\()', 'oracle.sysdate()', 'gi');
+  q := regexp_replace(q, '(?<=[\w$#"])@\s*[A-Za-z_][\w$#]*', '', 'g');
   lim := substring(q from '(?i)(?<![\w.])rownum\s*(?:<=|<|=)\s*\d+');
   IF lim IS NOT NULL THEN
     q := regexp_replace(q, '(?<![\w.])rownum\s*(<=|<|=)\s*\d+', '1 = 1', 'i')
