@@ -48,4 +48,20 @@ Partial Public Class ClmastModificationTests
             Close(opened)
         End Try
     End Sub
+
+    ''' <summary>The toolbar's Edit asks for a client first (CheckClientSelected, its own message) and leaves Save off.</summary>
+    <Fact>
+    Public Sub EditWithoutAClientAsksForOne()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuclmastmodification", shown)
+        Try
+            Dim menuBar = CType(screen.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), DevExpress.XtraBars.BarManager)
+            Dim edit = menuBar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(item) item.Name = "Edit")
+            Dim save = menuBar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(item) item.Name = "Save")
+            Assert.Equal({"ZENSATRO - Client Modification"}, LoginTests.Answering(Sub() edit.PerformClick()))
+            Assert.False(save.Enabled)
+        Finally
+            Close(screen)
+        End Try
+    End Sub
 End Class
