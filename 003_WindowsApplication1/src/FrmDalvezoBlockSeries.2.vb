@@ -326,7 +326,7 @@ Public Class frmDalvezoBlockSeries
 
 #End Region
 
-    Public Function GetOperationRole() As CCMService.CCMRole Implements IOperationRole.GetOperationRole
+    Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
         Return New CCMService.CCMRole("Cdslcompanyadd", "Cdslcompanyedit", "Cdslcompanydel", Me)
 
     End Function

@@ -32,12 +32,6 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub mnuPCRRequestMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPCRRequestMaster.ItemClick
-        frmRequestDescription.MdiParent = Me
-        frmRequestDescription.Show()
-        mnuPCRRequestMaster.Enabled = False
-    End Sub
-
     Private Sub mnuImportDebarred_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImportDebarred.ItemClick
         MainformDisplay()
 
@@ -65,13 +59,6 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "NsdlCharges"
         frmImpData.Show()
         MnuCDSLChargesVar.Enabled = False
-    End Sub
-
-    Private Sub mnuDalvezoBulkSearch_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoBulkSearch.ItemClick
-        MainformDisplay()
-        FrmDalvezoBulkSearch.MdiParent = Me
-        FrmDalvezoBulkSearch.Show()
-        mnuDalvezoBulkSearch.Enabled = False
     End Sub
 
     Private Sub mnuBulkDealerCodeImport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBulkDealerCodeImport.ItemClick

@@ -358,4 +358,17 @@ Partial Public Class frmMenu
         mnuPCRReports.Enabled = False
     End Sub
 
+    Private Sub mnuPCRRequestMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPCRRequestMaster.ItemClick
+        frmRequestDescription.MdiParent = Me
+        frmRequestDescription.Show()
+        mnuPCRRequestMaster.Enabled = False
+    End Sub
+
+    Private Sub mnuDalvezoBulkSearch_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoBulkSearch.ItemClick
+        MainformDisplay()
+        FrmDalvezoBulkSearch.MdiParent = Me
+        FrmDalvezoBulkSearch.Show()
+        mnuDalvezoBulkSearch.Enabled = False
+    End Sub
+
 End Class

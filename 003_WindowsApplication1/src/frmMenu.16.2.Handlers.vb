@@ -236,12 +236,6 @@ Partial Public Class frmMenu
         mnucentralKYCexport.Enabled = False
     End Sub
 
-    Private Sub mnuPCRGroupMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPCRGroupMaster.ItemClick
-        frmPcrGroupingMaster.MdiParent = Me
-        frmPcrGroupingMaster.Show()
-        mnuPCRGroupMaster.Enabled = False
-    End Sub
-
     Private Sub mnuDalvezoBulkImp_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoBulkImp.ItemClick
         MainformDisplay()
         ' frmRgrBulkimpdata is opened without a role check. Its option is set before Show.

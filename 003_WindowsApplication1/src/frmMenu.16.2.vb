@@ -205,4 +205,11 @@ Partial Public Class frmMenu
         frmBulkSubBrokerage.Show()
         mnuSubBrokVariation.Enabled = False
     End Sub
+
+    Private Sub mnuPCRGroupMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPCRGroupMaster.ItemClick
+        frmPcrGroupingMaster.MdiParent = Me
+        frmPcrGroupingMaster.Show()
+        mnuPCRGroupMaster.Enabled = False
+    End Sub
+
 End Class

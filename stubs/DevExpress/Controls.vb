@@ -264,6 +264,7 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Public Property ShowToolTips As Boolean = True
+        Public Property ToolTipIconType As ToolTipIconType
     End Class
 
     Public Class SimpleButtonImageOptions
