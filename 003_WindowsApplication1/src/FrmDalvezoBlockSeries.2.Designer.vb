@@ -12,6 +12,7 @@ Partial Class frmDalvezoBlockSeries
     End Sub
 
     'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -390,4 +391,24 @@ Partial Class frmDalvezoBlockSeries
 
     End Sub
 
+    Friend WithEvents LayCtrlCourier As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents laygrpRoot As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ctxtSeriesCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblCode As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents lblName As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents laygrpCourIntroAnalyst As DevExpress.XtraLayout.LayoutControlGroup
+    Private WithEvents imageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cbooption As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents spnEndRange As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents spnStartRange As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SimpleLabelItem1 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents SimpleLabelItem2 As DevExpress.XtraLayout.SimpleLabelItem
+    Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem3 As DevExpress.XtraLayout.EmptySpaceItem
+    Friend WithEvents EmptySpaceItem4 As DevExpress.XtraLayout.EmptySpaceItem
 End Class

@@ -12,6 +12,7 @@ Partial Class frmPcrDirectTransfer
     End Sub
 
     'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -281,4 +282,19 @@ Partial Class frmPcrDirectTransfer
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents chkSelectAll As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents grconPcrTransfer As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwpcrScanUpdate As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CmdSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lestatus As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblStatus As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents CmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pandate As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ddpTodate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpFromDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblTodate As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblFromdate As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkPhysicalreject As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
 End Class

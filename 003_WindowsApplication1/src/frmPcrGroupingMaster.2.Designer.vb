@@ -12,6 +12,7 @@ Partial Class frmPcrGroupingMaster
     End Sub
 
     'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -219,4 +220,19 @@ Partial Class frmPcrGroupingMaster
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents BarManagerFormRequest As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lblRequestType As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblFormType As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lerequesttype As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leformtype As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents grconformrequesttype As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwformrequesttype As DevExpress.XtraGrid.Views.Grid.GridView
 End Class

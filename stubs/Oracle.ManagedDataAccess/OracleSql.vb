@@ -24,6 +24,9 @@ Namespace Oracle.ManagedDataAccess.Client
             (New Regex("(?<![\w.$#:])(\d+(?:\.\d+)?)(?=(?![eE]\d)[A-Za-z_])"), "$1 ")}
         Private ReadOnly RownumLimit As New Regex("(?<![\w.])ROWNUM\s*(<=|<|=)\s*(\d+)", RegexOptions.IgnoreCase)
         Private ReadOnly Rownum As New Regex("(?<![\w.])ROWNUM\b", RegexOptions.IgnoreCase)
+        ''' <summary>An UPDATE's table (with its owner) and alias: Oracle lets a column that SET assigns carry their name,
+        ''' PostgreSQL takes the column alone.</summary>
+        Private ReadOnly UpdateTarget As New Regex("^\s*UPDATE\s+(?:[\w$#]+\.)?([\w$#]+)(?:\s+(?!SET\b)([\w$#]+))?\s+SET\b", RegexOptions.IgnoreCase)
         ''' <summary>The database's links and the user (schema) each logs in as; OracleConnection reads them once.</summary>
         Friend Links As Dictionary(Of String, String)
         ''' <summary>A name without its owner over a link: it is in the schema of the link's user (Oracle reads a space after
@@ -113,12 +116,26 @@ Namespace Oracle.ManagedDataAccess.Client
                 code = rw.Pattern.Replace(code, rw.Replacement)
             Next
             code = RownumToLimit(code)
+            code = SetColumns(code)
             Dim position As Integer = 0
             code = Bind.Replace(code, Function(m)
                                           position += 1
                                           Return bindTo(m.Groups(1).Value, position - 1)
                                       End Function)
             Return Masked.Replace(code, Function(m) literals(CInt(m.Groups(1).Value)))
+        End Function
+
+        ''' <summary>Drops the table's or alias's name before each column an UPDATE's SET assigns.</summary>
+        Private Function SetColumns(code As String) As String
+            Dim target = UpdateTarget.Match(code)
+            If Not target.Success Then Return code
+            Dim names = target.Groups(1).Value & If(target.Groups(2).Success, "|" & target.Groups(2).Value, "")
+            Dim setEnd = code.Length
+            Dim where = TopLevel(code, WhereWord).FirstOrDefault()
+            If where IsNot Nothing Then setEnd = where.Index
+            Dim assigned As New Regex("(?<=(\bSET|,)\s*)(" & names & ")\s*\.\s*(?=[\w$#]+\s*=)", RegexOptions.IgnoreCase)
+            Dim setStart = target.Length - 3
+            Return code.Substring(0, setStart) & assigned.Replace(code.Substring(setStart, setEnd - setStart), "") & code.Substring(setEnd)
         End Function
 
         ''' <summary>The position after the parenthesis that closes the one opened at open.</summary>
