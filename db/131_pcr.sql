@@ -9,3 +9,28 @@ INSERT INTO zensatro.tblpcrformtypelookup (nformno, cformtype) VALUES
 INSERT INTO zensatro.tblclrequestdesc (nrequestno, crequestdesc, cconfirm) VALUES
 (131, 'PCR Group Request', 'N'),
 (132, 'PCR Confirm Request', 'N');
+-- The Dalvezo bulk search looks a client up by PAN or name in the CCM client master and in the back office
+-- (@cmldlink, ldbo), with Oracle's UTL_MATCH.EDIT_DISTANCE_SIMILARITY giving how near each name is to the one typed:
+-- 100 less the edit distance as a percentage of the longer name.
+CREATE SCHEMA utl_match;
+GRANT USAGE ON SCHEMA utl_match TO dba;
+CREATE FUNCTION utl_match.edit_distance_similarity(s1 text, s2 text) RETURNS integer LANGUAGE plpgsql IMMUTABLE AS $$
+DECLARE
+    a text := coalesce(s1, ''); b text := coalesce(s2, '');
+    prev integer[]; cur integer[]; i integer; j integer;
+BEGIN
+    IF greatest(length(a), length(b)) = 0 THEN RETURN 100; END IF;
+    prev := array(SELECT generate_series(0, length(b)));
+    FOR i IN 1 .. length(a) LOOP
+        cur := array[i];
+        FOR j IN 1 .. length(b) LOOP
+            cur := cur || least(prev[j + 1] + 1, cur[j] + 1, prev[j] + CASE WHEN substr(a, i, 1) = substr(b, j, 1) THEN 0 ELSE 1 END);
+        END LOOP;
+        prev := cur;
+    END LOOP;
+    RETURN 100 - (prev[length(b) + 1] * 100 / greatest(length(a), length(b)));
+END $$;
+CREATE TABLE zensatro.tblldcldocuments (ncommonclientnumber numeric, cpassportno varchar(20), cccemailaddress varchar(100));
+CREATE TABLE ldbo.accountemaildetail (firmnumber varchar(10), code varchar(20), oowncode varchar(20), email varchar(100), cemailcc varchar(100));
+ALTER TABLE ldbo.accountgensplit ADD COLUMN IF NOT EXISTS code varchar(20), ADD COLUMN IF NOT EXISTS cstatus varchar(1);
+ALTER TABLE ldbo.tblclientuccdetail ADD COLUMN IF NOT EXISTS cpassportno varchar(20);

@@ -110,4 +110,37 @@ Partial Public Class ClmastModificationTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>The Dalvezo bulk search refuses an empty PAN and finds the client of the PAN typed in the client master.</summary>
+    <Fact>
+    Public Sub DalvezoBulkSearchFindsTheClientOfAPan()
+        Dim client = {"tblclmast (ncommonclientnumber, cclientcode, cclientname) values (1310, 'PCR1310', 'PCR SEARCH CLIENT')",
+                      "tblcldetails (ncommonclientnumber, cpannumber, cclientcity) values (1310, 'PCRZZ1310K', 'MUMBAI')",
+                      "tblldcldetails (ncommonclientnumber, cfirmnumber, cowncode) values (1310, 'F31', 'PCR1310')",
+                      "tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) values (1310, 'F31', 'B31')",
+                      "tblldclcontactinfo (ncommonclientnumber, cfirmnumber) values (1310, 'F31')",
+                      "tblldcldocuments (ncommonclientnumber, cpassportno) values (1310, 'P1310')",
+                      "tblldclcostinfo (ncommonclientnumber, cstatus) values (1310, 'A')"}
+        Using menu = PcrLoggedInMenu()
+            Try
+                For Each row In client
+                    PcrExecute("insert into " & row)
+                Next
+                Dim screen = PcrOpen(Of WindowsApplication1.FrmDalvezoBulkSearch)(menu, "mnuDalvezoBulkSearch")
+                CType(PcrMember(screen, "RadioGroup1"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 0
+                Dim search = CType(PcrMember(screen, "BtnSearch"), DevExpress.XtraEditors.SimpleButton)
+                Assert.Equal({"Pan Number Cannot be left Blank ."}, PcrAnsweringYes(Sub() search.PerformClick()))
+                CType(PcrMember(screen, "cTxtPanNumber"), DevExpress.XtraEditors.TextEdit).Text = "PCRZZ1310K"
+                Assert.Empty(PcrAnsweringYes(Sub() search.PerformClick()))
+                Dim grid = CType(PcrMember(screen, "grVwSearchName"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Assert.Equal(1, grid.RowCount)
+                Assert.Equal({"PCR1310", "PCR SEARCH CLIENT", "B31", "P1310", "MUMBAI"}, {"ClientCode", "ClientName", "BranchCode", "PassportNumber", "City"}.Select(Function(c) CStr(grid.GetRowCellValue(0, c))))
+                Assert.Equal({"Do you want to Exit."}, PcrAnsweringYes(Sub() PcrToolbar(screen, "BarManager1", "Exit")))
+            Finally
+                For Each row In client
+                    PcrExecute("delete from " & row.Split(" "c)(0) & " where ncommonclientnumber = 1310")
+                Next
+            End Try
+        End Using
+    End Sub
 End Class
