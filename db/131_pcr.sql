@@ -34,3 +34,25 @@ CREATE TABLE zensatro.tblldcldocuments (ncommonclientnumber numeric, cpassportno
 CREATE TABLE ldbo.accountemaildetail (firmnumber varchar(10), code varchar(20), oowncode varchar(20), email varchar(100), cemailcc varchar(100));
 ALTER TABLE ldbo.accountgensplit ADD COLUMN IF NOT EXISTS code varchar(20), ADD COLUMN IF NOT EXISTS cstatus varchar(1);
 ALTER TABLE ldbo.tblclientuccdetail ADD COLUMN IF NOT EXISTS cpassportno varchar(20);
+-- The Dalvezo series block (frmDalvezoBlockSeries): a code's blocked number range for an option; sp_RGRBlockSeries
+-- adds ("I") a range, changes ("U") the option of the range inid or deletes ("D") it, answering "99" and its message.
+CREATE SEQUENCE zensatro.seq_rgrblockseries;
+CREATE TABLE zensatro.tblrgrblockseries (nid numeric DEFAULT nextval('zensatro.seq_rgrblockseries'), coption varchar(50),
+    cseriescode varchar(20), nstartrange numeric, nendrange numeric);
+CREATE PROCEDURE zensatro.sp_rgrblockseries(OUT oresult varchar, IN icuact varchar, IN icseriescode varchar, IN icoption varchar,
+  IN instartrange numeric, IN inendrange numeric, IN inid numeric)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF icuact = 'I' THEN
+    INSERT INTO zensatro.tblrgrblockseries (coption, cseriescode, nstartrange, nendrange) VALUES (icoption, icseriescode, instartrange, inendrange);
+    oresult := '99 Record Saved Successfully.';
+  ELSIF icuact = 'U' THEN
+    UPDATE zensatro.tblrgrblockseries SET coption = icoption WHERE nid = inid;
+    oresult := '99 Record Updated Successfully.';
+  ELSIF icuact = 'D' THEN
+    DELETE FROM zensatro.tblrgrblockseries WHERE nid = inid;
+    oresult := '99 Record Deleted Successfully.';
+  ELSE
+    oresult := 'ORA-20001: Unknown action ' || coalesce(icuact, '') || '.';
+  END IF;
+END $$;

@@ -80,11 +80,4 @@ Partial Public Class frmMenu
         frmComRptLet.Show()
     End Sub
 
-    Private Sub mnuDalvezoSeriesBlock_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoSeriesBlock.ItemClick
-        MainformDisplay()
-        frmDalvezoBlockSeries.MdiParent = Me
-        frmDalvezoBlockSeries.Show()
-        mnuDalvezoSeriesBlock.Enabled = False
-    End Sub
-
 End Class

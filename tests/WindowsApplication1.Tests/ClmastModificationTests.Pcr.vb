@@ -143,4 +143,28 @@ Partial Public Class ClmastModificationTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>The Dalvezo series block adds a code's blocked range, finds it again with Browse and deletes it.</summary>
+    <Fact>
+    Public Sub DalvezoSeriesBlockAddsFindsAndDeletesARange()
+        Dim block = OtherMastersTests.Opened("mnuDalvezoSeriesBlock", "frmDalvezoBlockSeries")
+        Try
+            Dim screen = block.Screen
+            CdslNsdlMastersTests.Press(screen, "Add")
+            OtherMastersTests.Type(screen, "ctxtSeriesCode", "PCRS1")
+            CType(OtherMastersTests.Member(screen, "spnStartRange"), DevExpress.XtraEditors.SpinEdit).Value = 100
+            CType(OtherMastersTests.Member(screen, "spnEndRange"), DevExpress.XtraEditors.SpinEdit).Value = 200
+            Assert.Contains("Record Saved Successfully.", CdslNsdlMastersTests.Press(screen, "Save"))
+            Dim saved = OtherMastersTests.Rows("select nid, coption, nstartrange, nendrange from tblrgrblockseries where cseriescode = 'PCRS1'")
+            Assert.Equal({"INV", "100", "200"}, {CStr(saved.Rows(0)("coption")), CInt(saved.Rows(0)("nstartrange")).ToString(), CInt(saved.Rows(0)("nendrange")).ToString()})
+            OtherMastersTests.Type(screen, "ctxtSeriesCode", "")
+            CdslNsdlMastersTests.Press(screen, "Browse", pick:=CInt(saved.Rows(0)("nid")).ToString())
+            Assert.Equal("PCRS1", OtherMastersTests.Member(screen, "ctxtSeriesCode").Text)
+            Assert.Contains("Record Deleted Successfully.", CdslNsdlMastersTests.Press(screen, "Delete"))
+            Assert.Equal(0, OtherMastersTests.Rows("select nid from tblrgrblockseries where cseriescode = 'PCRS1'").Rows.Count)
+        Finally
+            OtherMastersTests.Leave(block)
+            PcrExecute("delete from tblrgrblockseries where cseriescode = 'PCRS1'")
+        End Try
+    End Sub
 End Class
