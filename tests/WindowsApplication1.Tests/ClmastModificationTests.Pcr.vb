@@ -109,4 +109,29 @@ Partial Public Class ClmastModificationTests
             PcrExecute("delete from tblrgrblockseries where cseriescode = 'PCRS1'")
         End Try
     End Sub
+
+    ''' <summary>On a Branch login the series block saves a range and deletes it through the service's host.</summary>
+    <Fact>
+    Public Sub BranchLoginSeriesBlockSavesAndDeletesThroughTheService()
+        Using host = BranchLoginTests.StartedHost()
+            Dim block As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                block = OtherMastersTests.Opened("mnuDalvezoSeriesBlock", "frmDalvezoBlockSeries", branch:=True)
+                Dim screen = block.Screen
+                CdslNsdlMastersTests.Press(screen, "Add")
+                OtherMastersTests.Type(screen, "ctxtSeriesCode", "PCRB1")
+                OtherMastersTests.Member(screen, "spnEndRange").Value = 50
+                Assert.Contains("Record Saved Successfully.", CdslNsdlMastersTests.Press(screen, "Save"))
+                Dim nid = CInt(OtherMastersTests.Rows("select nid from tblrgrblockseries where cseriescode = 'PCRB1'").Rows(0)(0))
+                CdslNsdlMastersTests.Press(screen, "Browse", pick:=nid.ToString())
+                Assert.Contains("Record Deleted Successfully.", CdslNsdlMastersTests.Press(screen, "Delete"))
+                Assert.Equal(0, OtherMastersTests.Rows("select nid from tblrgrblockseries where cseriescode = 'PCRB1'").Rows.Count)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If block.Screen IsNot Nothing Then OtherMastersTests.Leave(block)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                PcrExecute("delete from tblrgrblockseries where cseriescode = 'PCRB1'")
+            End Try
+        End Using
+    End Sub
 End Class
