@@ -217,4 +217,11 @@ Partial Public Class frmMenu
         frmDpDetailsMaster.Show()
         mnudpmodification.Enabled = False
     End Sub
+
+    Private Sub mnuPCRGroupMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPCRGroupMaster.ItemClick
+        frmPcrGroupingMaster.MdiParent = Me
+        frmPcrGroupingMaster.Show()
+        mnuPCRGroupMaster.Enabled = False
+    End Sub
+
 End Class

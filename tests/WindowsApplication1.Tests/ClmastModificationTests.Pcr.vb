@@ -1,0 +1,137 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The PCR screens of group A2-clmast-modification-PCR as the menu opens them for the seeded user after an HO login,
+' against the local database (db/start.sh, db/131_pcr.sql), through OtherMastersTests' steps. Needs an X display.
+Partial Public Class ClmastModificationTests
+    ''' <summary>Clicks the screen's toolbar button with this name (LDToolBar's buttons on its BarManager), answering Yes.</summary>
+    Private Shared Function PcrToolbar(screen As Form, name As String) As List(Of String)
+        Dim item = OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = name)
+        Return OtherMastersTests.Doing(Sub() item.PerformClick())
+    End Function
+
+    Private Shared Sub PcrExecute(sql As String)
+        GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {sql})
+    End Sub
+
+    ''' <summary>The PCR group master groups a request type under a form type: the saved pair shows in its grid.</summary>
+    <Fact>
+    Public Sub PcrGroupMasterGroupsARequestTypeUnderAFormType()
+        Dim group = OtherMastersTests.Opened("mnuPCRGroupMaster", "frmPcrGroupingMaster")
+        Try
+            Dim screen = group.Screen
+            OtherMastersTests.Member(screen, "leformtype").EditValue = "2"
+            OtherMastersTests.Member(screen, "lerequesttype").EditValue = 131D
+            Assert.Equal({"Do You Want To Save"}, PcrToolbar(screen, "Save"))
+            Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, "grvwformrequesttype")
+            Assert.Contains(Enumerable.Range(0, grid.RowCount), Function(r) CStr(grid.GetRowCellValue(r, "Request Type")) = "PCR Group Request" AndAlso CStr(grid.GetRowCellValue(r, "Form Type")) = "BANK CHANGE FORM")
+            Assert.Equal({"Do You Want To Close"}, PcrToolbar(screen, "Exit"))
+            Assert.True(screen.IsDisposed)
+        Finally
+            OtherMastersTests.Leave(group)
+            PcrExecute("update tblclrequestdesc set nformno = null where nrequestno = 131")
+        End Try
+    End Sub
+
+    ''' <summary>The PCR request master confirms the request types ticked in its grid and shows them ticked again.</summary>
+    <Fact>
+    Public Sub PcrRequestMasterConfirmsTheTickedRequestTypes()
+        Dim request = OtherMastersTests.Opened("mnuPCRRequestMaster", "frmRequestDescription")
+        Try
+            Dim screen = request.Screen
+            Dim rows = Function() CType(screen.GetType().GetField("lodatatable", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(screen), DataTable).Rows.Cast(Of DataRow)()
+            rows().Single(Function(r) CInt(r("RequestNo")) = 132)("Confirm") = "Y"
+            Assert.Equal({"Record Updated Sucessfully"}, PcrToolbar(screen, "Save"))
+            Assert.Equal("Y", rows().Single(Function(r) CInt(r("RequestNo")) = 132)("Confirm"))
+            Assert.Equal({"Do You Want To Exit"}, PcrToolbar(screen, "Exit"))
+        Finally
+            OtherMastersTests.Leave(request)
+            PcrExecute("update tblclrequestdesc set cconfirm = 'N' where nrequestno = 132")
+        End Try
+    End Sub
+
+    ''' <summary>The Dalvezo bulk search refuses an empty PAN, finds the client of the PAN typed in the client master and
+    ''' exports it to the spreadsheet window.</summary>
+    <Fact>
+    Public Sub DalvezoBulkSearchFindsTheClientOfAPan()
+        Dim client = {"tblclmast (ncommonclientnumber, cclientcode, cclientname) values (1310, 'PCR1310', 'PCR SEARCH CLIENT')",
+                      "tblcldetails (ncommonclientnumber, cpannumber, cclientcity) values (1310, 'PCRZZ1310K', 'MUMBAI')",
+                      "tblldcldetails (ncommonclientnumber, cfirmnumber, cowncode) values (1310, 'F31', 'PCR1310')",
+                      "tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) values (1310, 'F31', 'B31')",
+                      "tblldclcontactinfo (ncommonclientnumber, cfirmnumber) values (1310, 'F31')",
+                      "tblldcldocuments (ncommonclientnumber, cpassportno) values (1310, 'P1310')",
+                      "tblldclcostinfo (ncommonclientnumber, cstatus) values (1310, 'A')"}
+        Dim search = OtherMastersTests.Opened("mnuDalvezoBulkSearch", "FrmDalvezoBulkSearch")
+        Try
+            For Each row In client
+                PcrExecute("insert into " & row)
+            Next
+            Dim screen = search.Screen
+            OtherMastersTests.Member(screen, "RadioGroup1").SelectedIndex = 0
+            Dim button As DevExpress.XtraEditors.SimpleButton = OtherMastersTests.Member(screen, "BtnSearch")
+            Assert.Equal({"Pan Number Cannot be left Blank ."}, OtherMastersTests.Doing(Sub() button.PerformClick()))
+            OtherMastersTests.Type(screen, "cTxtPanNumber", "PCRZZ1310K")
+            Assert.Empty(OtherMastersTests.Doing(Sub() button.PerformClick()))
+            Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, "grVwSearchName")
+            Assert.Equal(1, grid.RowCount)
+            Assert.Equal({"PCR1310", "PCR SEARCH CLIENT", "B31", "P1310", "MUMBAI"}, {"ClientCode", "ClientName", "BranchCode", "PassportNumber", "City"}.Select(Function(c) CStr(grid.GetRowCellValue(0, c))))
+            Assert.Contains("PCR1310", PcrToolbar(screen, "Excel"))
+            Assert.Equal({"Do you want to Exit."}, PcrToolbar(screen, "Exit"))
+        Finally
+            OtherMastersTests.Leave(search)
+            For Each row In client
+                PcrExecute("delete from " & row.Split(" "c)(0) & " where ncommonclientnumber = 1310")
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>The Dalvezo series block adds a code's blocked range, finds it again with Browse and deletes it.</summary>
+    <Fact>
+    Public Sub DalvezoSeriesBlockAddsFindsAndDeletesARange()
+        Dim block = OtherMastersTests.Opened("mnuDalvezoSeriesBlock", "frmDalvezoBlockSeries")
+        Try
+            Dim screen = block.Screen
+            CdslNsdlMastersTests.Press(screen, "Add")
+            OtherMastersTests.Type(screen, "ctxtSeriesCode", "PCRS1")
+            OtherMastersTests.Member(screen, "spnStartRange").Value = 100
+            OtherMastersTests.Member(screen, "spnEndRange").Value = 200
+            Assert.Contains("Record Saved Successfully.", CdslNsdlMastersTests.Press(screen, "Save"))
+            Dim saved = OtherMastersTests.Rows("select nid, coption, nstartrange, nendrange from tblrgrblockseries where cseriescode = 'PCRS1'")
+            Assert.Equal({"INV", "100", "200"}, {CStr(saved.Rows(0)("coption")), CInt(saved.Rows(0)("nstartrange")).ToString(), CInt(saved.Rows(0)("nendrange")).ToString()})
+            OtherMastersTests.Type(screen, "ctxtSeriesCode", "")
+            CdslNsdlMastersTests.Press(screen, "Browse", pick:=CInt(saved.Rows(0)("nid")).ToString())
+            Assert.Equal("PCRS1", OtherMastersTests.Member(screen, "ctxtSeriesCode").Text)
+            Assert.Contains("Record Deleted Successfully.", CdslNsdlMastersTests.Press(screen, "Delete"))
+            Assert.Equal(0, OtherMastersTests.Rows("select nid from tblrgrblockseries where cseriescode = 'PCRS1'").Rows.Count)
+        Finally
+            OtherMastersTests.Leave(block)
+            PcrExecute("delete from tblrgrblockseries where cseriescode = 'PCRS1'")
+        End Try
+    End Sub
+
+    ''' <summary>On a Branch login the series block saves a range and deletes it through the service's host.</summary>
+    <Fact>
+    Public Sub BranchLoginSeriesBlockSavesAndDeletesThroughTheService()
+        Using host = BranchLoginTests.StartedHost()
+            Dim block As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                block = OtherMastersTests.Opened("mnuDalvezoSeriesBlock", "frmDalvezoBlockSeries", branch:=True)
+                Dim screen = block.Screen
+                CdslNsdlMastersTests.Press(screen, "Add")
+                OtherMastersTests.Type(screen, "ctxtSeriesCode", "PCRB1")
+                OtherMastersTests.Member(screen, "spnEndRange").Value = 50
+                Assert.Contains("Record Saved Successfully.", CdslNsdlMastersTests.Press(screen, "Save"))
+                Dim nid = CInt(OtherMastersTests.Rows("select nid from tblrgrblockseries where cseriescode = 'PCRB1'").Rows(0)(0))
+                CdslNsdlMastersTests.Press(screen, "Browse", pick:=nid.ToString())
+                Assert.Contains("Record Deleted Successfully.", CdslNsdlMastersTests.Press(screen, "Delete"))
+                Assert.Equal(0, OtherMastersTests.Rows("select nid from tblrgrblockseries where cseriescode = 'PCRB1'").Rows.Count)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If block.Screen IsNot Nothing Then OtherMastersTests.Leave(block)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                PcrExecute("delete from tblrgrblockseries where cseriescode = 'PCRB1'")
+            End Try
+        End Using
+    End Sub
+End Class
