@@ -21,8 +21,8 @@ Partial Public Class frmDpDetailsMaster
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Private objtoolbar As LDToolBar
-    Private objcommfun As LDcommonFunctions
+    Private objtoolbar As LDToolBar = New LDToolBar
+    Private objcommfun As LDcommonFunctions = New LDcommonFunctions
     Private mcflag As String
     Private mcsegment As Integer
     Private mcclientcode As String
@@ -31,7 +31,7 @@ Partial Public Class frmDpDetailsMaster
     Private segmentrepo As RepositoryItemGridLookUpEdit
     Private addNewRow As Object
     Private pricetyperepo As RepositoryItemComboBox
-    Private objclsclientmaster As clsClientMaster
+    Private objclsclientmaster As TORVEDOR.clsClientMaster = New TORVEDOR.clsClientMaster
 
     Private Sub frmclientMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         objcommfun.LD_DisableCloseButton(Me.Handle)

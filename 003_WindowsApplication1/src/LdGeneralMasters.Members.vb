@@ -88,6 +88,7 @@ Public Module LdGeneralMastersGlobals
     Public Sub MessageHandler(ByVal ex As Exception, Optional ByVal frm As Object = Nothing)
         CatchOperations(ex, frm)
     End Sub
+    <Runtime.CompilerServices.Extension>
     Public Sub HandleException(ByVal ex As Exception, Optional ByVal frm As Object = Nothing)
         CatchOperations(ex, frm)
     End Sub

@@ -37,4 +37,33 @@ Partial Public Class ClientModificationTests
                                  End Sub)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' DP Details Modification as far as its own code runs (the client's details and DP rows come from the hidden
+    ''' string table, so no client is shown): its load builds its toolbar and leaves only the client code open; Save
+    ''' asks before it saves and No keeps the screen as it is; Escape asks, and Yes drops the code typed.
+    ''' </summary>
+    <Fact>
+    Public Sub DpDetailsModificationAsksBeforeSavingAndDropsAnEntryOnEscape()
+        Dim opened = OtherMastersTests.Opened("mnudpmodification", "frmDpDetailsMaster")
+        Dim screen = opened.Screen
+        Try
+            Assert.Equal({"New", "Edit", "Save", "Cancel", "Preview", "History", "Exit"},
+                         OtherMastersTests.Buttons(screen).OfType(Of DevExpress.XtraBars.BarButtonItem)().Select(Function(i) i.Name).ToArray())
+            Dim code As Control = OtherMastersTests.Member(screen, "ctxtclientcode")
+            Assert.True(code.Enabled)
+            Assert.False(CType(OtherMastersTests.Member(screen, "leFirm"), Control).Enabled)
+            Assert.False(CType(OtherMastersTests.Member(screen, "BtnRefresh"), Control).Enabled)
+            Assert.Equal({"Save changes made to this card ?"}, OtherMastersTests.Click(screen, "Save", DialogResult.No))
+            code.Text = "C0001"
+            Dim escape = Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(screen, {New KeyEventArgs(Keys.Escape)})
+            Assert.Equal({"Cancel the changes ?"}, OtherMastersTests.Doing(escape, DialogResult.No))
+            Assert.Equal("C0001", code.Text)
+            Assert.Equal({"Cancel the changes ?"}, OtherMastersTests.Doing(escape, DialogResult.Yes))
+            Assert.Equal("", code.Text)
+            Assert.True(code.Enabled)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
