@@ -41,7 +41,8 @@ Partial Public Class ClientModificationTests
     ''' <summary>
     ''' DP Details Modification as far as its own code runs (the client's details and DP rows come from the hidden
     ''' string table, so no client is shown): its load builds its toolbar and leaves only the client code open; Save
-    ''' asks before it saves and No keeps the screen as it is; Escape asks, and Yes drops the code typed.
+    ''' asks before it saves and No keeps the screen as it is; F10 opens the quick search for a client; Escape asks, and
+    ''' Yes drops the code typed.
     ''' </summary>
     <Fact>
     Public Sub DpDetailsModificationAsksBeforeSavingAndDropsAnEntryOnEscape()
@@ -55,8 +56,10 @@ Partial Public Class ClientModificationTests
             Assert.False(CType(OtherMastersTests.Member(screen, "leFirm"), Control).Enabled)
             Assert.False(CType(OtherMastersTests.Member(screen, "BtnRefresh"), Control).Enabled)
             Assert.Equal({"Save changes made to this card ?"}, OtherMastersTests.Click(screen, "Save", DialogResult.No))
+            Dim press = Sub(key As Keys) GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(screen, {New KeyEventArgs(key)})
+            Assert.Equal({"Quick Search"}, OtherMastersTests.Doing(Sub() press(Keys.F10)))
             code.Text = "C0001"
-            Dim escape = Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(screen, {New KeyEventArgs(Keys.Escape)})
+            Dim escape = Sub() press(Keys.Escape)
             Assert.Equal({"Cancel the changes ?"}, OtherMastersTests.Doing(escape, DialogResult.No))
             Assert.Equal("C0001", code.Text)
             Assert.Equal({"Cancel the changes ?"}, OtherMastersTests.Doing(escape, DialogResult.Yes))
