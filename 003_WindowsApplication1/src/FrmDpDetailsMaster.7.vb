@@ -62,9 +62,9 @@ Partial Public Class frmDpDetailsMaster
             ' command.
             For Each bitem As Object In brMainMenu.Items
                 If (bitem.Caption = "Edit") Then
-                    bitem.Visibility = False
+                    bitem.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
                 Else
-                    bitem.Visibility = True
+                    bitem.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
                 End If
                 bitem.Tag = bitem.Caption
             Next

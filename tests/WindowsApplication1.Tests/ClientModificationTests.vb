@@ -40,7 +40,7 @@ Partial Public Class ClientModificationTests
 
     ''' <summary>
     ''' DP Details Modification as far as its own code runs (the client's details and DP rows come from the hidden
-    ''' string table, so no client is shown): its load builds its toolbar and leaves only the client code open; Save
+    ''' string table, so no client is shown): its load builds its toolbar (Edit hidden) and leaves only the client code open; Save
     ''' asks before it saves and No keeps the screen as it is; F10 opens the quick search for a client; Escape asks, and
     ''' Yes drops the code typed.
     ''' </summary>
@@ -49,8 +49,9 @@ Partial Public Class ClientModificationTests
         Dim opened = OtherMastersTests.Opened("mnudpmodification", "frmDpDetailsMaster")
         Dim screen = opened.Screen
         Try
-            Assert.Equal({"New", "Edit", "Save", "Cancel", "Preview", "History", "Exit"},
-                         OtherMastersTests.Buttons(screen).OfType(Of DevExpress.XtraBars.BarButtonItem)().Select(Function(i) i.Name).ToArray())
+            Assert.Equal({"New", "Save", "Cancel", "Preview", "History", "Exit"},
+                         OtherMastersTests.Buttons(screen).OfType(Of DevExpress.XtraBars.BarButtonItem)().
+                             Where(Function(i) i.Visibility = DevExpress.XtraBars.BarItemVisibility.Always).Select(Function(i) i.Name).ToArray())
             Dim code As Control = OtherMastersTests.Member(screen, "ctxtclientcode")
             Assert.True(code.Enabled)
             Assert.False(CType(OtherMastersTests.Member(screen, "leFirm"), Control).Enabled)
