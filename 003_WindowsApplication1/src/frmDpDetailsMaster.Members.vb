@@ -19,97 +19,97 @@ Partial Public Class LDToolBar
     End Class
 End Class
 
-''' <summary>The other program's screen settings the load reads: no layout is the authorisation layout here, the
-''' builders' queries go unencrypted (no order flag), and the maker shown is the signed-in user.</summary>
-Friend NotInheritable Class ENUM_MessageDetails
-    Friend Shared ReadOnly mclayoutdetails As Integer() = New Integer(16) {}
-    Friend Const morder As String = ""
-    Friend Const madd As String = "A"
-    Friend Const medit As String = "E"
-    Friend Const mcclientcodesearch As String = "ClientCode"
-    Friend Const mctitle As String = "DP Details Modification"
-    Friend Const mcquestion As String = "Cancel the changes ?"
-    Friend Shared ReadOnly Property msubmitby As String
-        Get
-            Return gcUserId
-        End Get
-    End Property
-End Class
-
-Friend Enum ENUM_LAYOUTID
-    AUTHLAYOUT = 1
-End Enum
-
-''' <summary>The builders' connection (the signed-in one) and the firm look-up's value field.</summary>
-Friend NotInheritable Class ENUM_DBFields
-    Friend Const firm_id As String = "firm_id"
-    Friend Shared ReadOnly Property ldpnum As TORVEDOR.clsconnection
-        Get
-            Return gstrPartyCode
-        End Get
-    End Property
-End Class
-
-''' <summary>The DP grid's columns that MouseDownMethod1 gives their editors, by position.</summary>
-Friend Enum Except
-    dpDetails
-    beneficiaryac
-    dppurpose
-    reasoncode
-    reasondetails
-    cmflag2
-    lndpid
-    lddate
-    ldmessage
-    staticdata1
-    gcmvalue2
-    lnacctstatus
-    deactivationdate
-    lnenddate
-    instdate
-    depositorycode
-    ldacctstatus
-    backofficeaccid
-    primarykeyno
-    userdefinedremarks
-    isCDSLToNSDL
-End Enum
-
-''' <summary>The other program's save settings (.5): the procedure call goes through this program's
-''' CRFn_Execute_SQL_Queries in the ZENSATRO schema, whose success status is "99"; each toolbar action is already
-''' audited by ActionAudit, so the save's own audit entry has nothing more to write.</summary>
-Friend NotInheritable Class GlobalVariables
-    Friend Const GBLCON_COMPONENTS As String = ""
-    Friend Const GBLCON_EDIT As String = "Edit"
-    Friend Const GBLCON_LDINSERT As String = "I"
-    Friend Const GBLCON_PREFIX As String = ""
-    Friend Const GBLCON_SUCCESS As String = "99"
-    Friend Const GBLCallerRuntime_DLL As String = ""
-    Friend Shared ReadOnly Property GBLCON_LDCCMDB As String
-        Get
-            Return gstrCCMGlobalSchemaName
-        End Get
-    End Property
-    Friend Shared ReadOnly GBLN_OracleTransaction As Object() = {Nothing}
-    Friend Shared ReadOnly Property GBLS_LoginUser As String
-        Get
-            Return gcUserId
-        End Get
-    End Property
-    Friend Shared ReadOnly Property GBLS_UserCode As String
-        Get
-            Return gcUserId
-        End Get
-    End Property
-    Friend Shared Function UpdateChangeAudit(ByVal pcUser As String, ByVal pcPurpose As String) As Boolean
-        Return True
-    End Function
-    Friend Shared Sub FormatErrorMessage(ByVal ex As Exception, ByVal frm As Object)
-        CatchOperations(ex, frm)
-    End Sub
-End Class
-
 Partial Public Class frmDpDetailsMaster
+    ''' <summary>The other program's screen settings the load reads: no layout is the authorisation layout here, the
+    ''' builders get an empty encryption flag (morder), and the maker shown is the signed-in user.</summary>
+    Private NotInheritable Class ENUM_MessageDetails
+        Friend Shared ReadOnly mclayoutdetails As Integer() = New Integer(16) {}
+        Friend Const morder As String = ""
+        Friend Const madd As String = "A"
+        Friend Const medit As String = "E"
+        Friend Const mcclientcodesearch As String = "ClientCode"
+        Friend Const mctitle As String = "DP Details Modification"
+        Friend Const mcquestion As String = "Cancel the changes ?"
+        Friend Shared ReadOnly Property msubmitby As String
+            Get
+                Return gcUserId
+            End Get
+        End Property
+    End Class
+
+    Private Enum ENUM_LAYOUTID
+        AUTHLAYOUT = 1
+    End Enum
+
+    ''' <summary>The builders' connection (the signed-in one) and the firm look-up's value field.</summary>
+    Private NotInheritable Class ENUM_DBFields
+        Friend Const firm_id As String = "firm_id"
+        Friend Shared ReadOnly Property ldpnum As TORVEDOR.clsconnection
+            Get
+                Return gstrPartyCode
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>The DP grid's columns that MouseDownMethod1 gives their editors, by position.</summary>
+    Private Enum Except
+        dpDetails
+        beneficiaryac
+        dppurpose
+        reasoncode
+        reasondetails
+        cmflag2
+        lndpid
+        lddate
+        ldmessage
+        staticdata1
+        gcmvalue2
+        lnacctstatus
+        deactivationdate
+        lnenddate
+        instdate
+        depositorycode
+        ldacctstatus
+        backofficeaccid
+        primarykeyno
+        userdefinedremarks
+        isCDSLToNSDL
+    End Enum
+
+    ''' <summary>The other program's save settings (.5): the procedure call goes through this program's
+    ''' CRFn_Execute_SQL_Queries in the ZENSATRO schema, whose success status is "99"; each toolbar action is already
+    ''' audited by ActionAudit, so the save's own audit entry has nothing more to write.</summary>
+    Private NotInheritable Class GlobalVariables
+        Friend Const GBLCON_COMPONENTS As String = ""
+        Friend Const GBLCON_EDIT As String = "Edit"
+        Friend Const GBLCON_LDINSERT As String = "I"
+        Friend Const GBLCON_PREFIX As String = ""
+        Friend Const GBLCON_SUCCESS As String = "99"
+        Friend Const GBLCallerRuntime_DLL As String = ""
+        Friend Shared ReadOnly Property GBLCON_LDCCMDB As String
+            Get
+                Return gstrCCMGlobalSchemaName
+            End Get
+        End Property
+        Friend Shared ReadOnly GBLN_OracleTransaction As Object() = {Nothing}
+        Friend Shared ReadOnly Property GBLS_LoginUser As String
+            Get
+                Return gcUserId
+            End Get
+        End Property
+        Friend Shared ReadOnly Property GBLS_UserCode As String
+            Get
+                Return gcUserId
+            End Get
+        End Property
+        Friend Shared Function UpdateChangeAudit(ByVal pcUser As String, ByVal pcPurpose As String) As Boolean
+            Return True
+        End Function
+        Friend Shared Sub FormatErrorMessage(ByVal ex As Exception, ByVal frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+    End Class
+
     ' The toolbar's buttons as ItemClick (.8) matches them: LD_ToolBar names each button by its caption.
     Private ReadOnly stbbbtnRefresh As New DevExpress.XtraBars.BarButtonItem With {.Name = "Refresh"}
     Private ReadOnly stBbtnSave As New DevExpress.XtraBars.BarButtonItem With {.Name = "Save"}
@@ -134,8 +134,8 @@ Partial Public Class frmDpDetailsMaster
     Private accountstatussatus As String = ""
     Private ReadOnly CONFIG As String() = Enumerable.Repeat("", 17).ToArray()
 
-    ' The builders of the client's and depository's queries (TORVEDOR), under the signed-in connection; their
-    ' queries run unencrypted.
+    ' The builders of the client's and depository's queries (TORVEDOR), under the signed-in connection, with an
+    ' empty encryption flag.
     Private ReadOnly LdMasterQuery As New TORVEDOR.clsMasterLookup
     Private Const Exchange As String = ""
     Private ReadOnly Property LdQuery As TORVEDOR.clsClientMaster
