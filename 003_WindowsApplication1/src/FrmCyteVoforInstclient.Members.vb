@@ -10,27 +10,23 @@ Partial Public Class FrmCyteVoforInstclient
     ''' comma-separated clients) under the firm, each grid with the columns its Save writes out.
     ''' </summary>
     Private Sub DisplayRecords(ByVal lcFirmnumber As String, ByVal lcClients As String)
-        Dim lcErr As String = ""
-        Dim lcInList As String = "'" & String.Join("','", lcClients.Split(","c).Select(Function(c) c.Trim.Replace("'", "''"))) & "'"
-        grconldjobbingbrokerage.DataSource = BrokerageOf("tblstcildcljobbingbrok", "cjobbingbrokcode", lcFirmnumber, lcInList)
-        grconlddeliverybrokerage.DataSource = BrokerageOf("tblstcildcldeliverybrok", "cdeliverybrokcode", lcFirmnumber, lcInList)
-        grconldturnoverbrokerage.DataSource = BrokerageOf("tblstcildclturnover", "cturnoverbrokcode", lcFirmnumber, lcInList)
-        grconldextrabrokerage.DataSource = BrokerageOf("tblstcildclextracharges", "cextrachargescode", lcFirmnumber, lcInList)
-        grconldcarryforwardbrokerage.DataSource = BrokerageOf("tblstcildclcarrybrok", "ccarrybrokcode", lcFirmnumber, lcInList)
+        grconldjobbingbrokerage.DataSource = BrokerageOf("jobbing", lcFirmnumber, lcClients)
+        grconlddeliverybrokerage.DataSource = BrokerageOf("delivery", lcFirmnumber, lcClients)
+        grconldturnoverbrokerage.DataSource = BrokerageOf("turnover", lcFirmnumber, lcClients)
+        grconldextrabrokerage.DataSource = BrokerageOf("extra", lcFirmnumber, lcClients)
+        grconldcarryforwardbrokerage.DataSource = BrokerageOf("ldcarry", lcFirmnumber, lcClients)
         cmdSave.Enabled = True
         cmdExcel.Enabled = True
     End Sub
 
-    ''' <summary>One brokerage kind's rows of the clients under the firm, with the product's description.</summary>
-    Private Function BrokerageOf(ByVal lcTable As String, ByVal lcBrokColumn As String, ByVal lcFirmnumber As String, ByVal lcInList As String) As DataTable
-        Dim lcErr As String = ""
-        Dim lcSql As String = "SELECT b.cexchcode CEXCHCODE, b.cbooktype CBOOKTYPE, b." & lcBrokColumn & " BROKCODE, b.dvalidupto DVALIDUPTO," &
-            " p.cproductdescription CPRODUCTDESCRIPTION, b.cgroupcode CGROUPCODE, b.nprouctcode NPROUCTCODE," &
-            " b.nbroktransactionno NBROKTRANSACTIONNO, b.cldowncode CLDOWNCODE FROM zensatro." & lcTable & " b" &
-            " LEFT JOIN zensatro.tblproduct p ON p.cfirmnumber = b.cfirmnumber AND p.nproductcode = b.nprouctcode" &
-            " WHERE b.cfirmnumber = '" & lcFirmnumber.Replace("'", "''") & "' AND b.cldowncode IN (" & lcInList & ")" &
-            " ORDER BY b.cexchcode, b.cbooktype"
-        Return If(LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcErr), New DataTable)
+    ''' <summary>
+    ''' One brokerage kind's rows of the clients under the firm, with the product's description: the cursor of
+    ''' sp_instclientbrokerage (db/123_client_modification_inst.sql), the kind named as the Save names its file.
+    ''' </summary>
+    Private Function BrokerageOf(ByVal lcKind As String, ByVal lcFirmnumber As String, ByVal lcClients As String) As DataTable
+        Dim mtArrayList As New ArrayList From {"oresult¥O¥C¥", "icfirmnumber¥I¥C¥" & lcFirmnumber, "icldowncode¥I¥C¥" & lcClients,
+            "ickind¥I¥C¥" & lcKind, "ocurbrokerage¥O¥R¥"}
+        Return If(TryCast(LD_ExecProcedure("ZENSATRO.sp_instclientbrokerage", mtArrayList, gcUserId, gcUserPass, gcDataString(0), 3), DataTable), New DataTable)
     End Function
 
     ''' <summary>Empties the grids and puts the selectors and buttons back as Load leaves them.</summary>
