@@ -30,3 +30,52 @@ BEGIN
     USING icfirmnumber, (SELECT array_agg(btrim(c)) FROM unnest(string_to_array(icldowncode, ',')) c);
   oresult := 'OK';
 END $$;
+
+-- The brokerage change's Save: each kind's file (the grid's rows: exchange, book type, code, valid upto dd/mm/yyyy,
+-- product description, group, product, transaction number, client; the carry-forward file without the description)
+-- becomes the rows of the clients (comma-separated) under the firm in its table, and each client's brokerage
+-- master waits for its verification (I) in tblldbrokclmast, as the modified brokerage client verification lists it.
+CREATE PROCEDURE zensatro.sp_cmcytevoslab(OUT oresult varchar, icuact varchar, icldowncode varchar,
+    icldintcode varchar, icclientname varchar, icclienttype varchar, incommonclientnumber numeric,
+    icfilejobbing varchar, icfiledelivery varchar, icfileturnover varchar, icfileextra varchar, icfilecarry varchar,
+    icfirmnumber varchar, icmaker varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcclients varchar[] := ARRAY(SELECT btrim(c) FROM unnest(string_to_array(icldowncode, ',')) c WHERE btrim(c) <> '');
+  lcclient varchar; f record; k record; r text[]; g integer; lcint varchar; lcname varchar; lnclient numeric;
+BEGIN
+  IF coalesce(array_length(lcclients, 1), 0) = 0 THEN oresult := '98Select Client Code'; RETURN; END IF;
+  FOR f IN SELECT * FROM (VALUES ('jobbing', icfilejobbing), ('delivery', icfiledelivery), ('turnover', icfileturnover),
+      ('extra', icfileextra), ('ldcarry', icfilecarry)) v(kind, file) LOOP
+    k := zensatro.fn_instclientbroktable(f.kind);
+    g := CASE f.kind WHEN 'ldcarry' THEN 5 ELSE 6 END;
+    EXECUTE format('DELETE FROM zensatro.%I WHERE cfirmnumber = $1 AND cldowncode = ANY ($2)', k.octable) USING icfirmnumber, lcclients;
+    FOR r IN SELECT string_to_array(line, '|')
+        FROM regexp_split_to_table(replace(pg_read_file(rtrim(icfiledir, '/') || '/' || f.file), U&'\FEFF', ''), E'\r?\n') line LOOP
+      CONTINUE WHEN coalesce(btrim(r[1]), '') = '';
+      EXECUTE format('INSERT INTO zensatro.%I (cldowncode, cfirmnumber, cexchcode, cbooktype, %I, dvalidupto, cgroupcode,'
+          ' nprouctcode, nbroktransactionno, dmodifieddate, cmaker) VALUES ($1, $2, $3, $4, $5, $6, $7, $8, $9, localtimestamp, $10)',
+          k.octable, k.occolumn)
+        USING coalesce(nullif(btrim(r[g + 3]), ''), lcclients[1]), icfirmnumber, btrim(r[1]), btrim(r[2]), btrim(r[3]),
+          to_date(btrim(r[4]), 'DD/MM/YYYY'), btrim(r[g]), nullif(btrim(r[g + 1]), '')::numeric,
+          nullif(btrim(r[g + 2]), '')::numeric, icmaker;
+    END LOOP;
+  END LOOP;
+  FOREACH lcclient IN ARRAY lcclients LOOP
+    lcint := NULL; lcname := NULL; lnclient := NULL;
+    SELECT code, fibsacct INTO lcint, lcname FROM zensatro.ldfibs WHERE oowncode = lcclient AND firmnumber = icfirmnumber LIMIT 1;
+    SELECT ncommonclientnumber INTO lnclient FROM zensatro.tblldcldetails
+      WHERE cowncode = lcclient AND cfirmnumber = icfirmnumber LIMIT 1;
+    lcint := coalesce(lcint, nullif(icldintcode, '')); lcname := coalesce(lcname, nullif(icclientname, ''));
+    lnclient := coalesce(lnclient, nullif(incommonclientnumber, 0));
+    UPDATE zensatro.tblldbrokclmast SET cstatus = 'I', cldintcode = lcint, cclientname = lcname,
+        ncommonclientnumber = lnclient, cmaker = icmaker, dmodifieddate = localtimestamp, cchecker = NULL,
+        dverifydate = NULL, dtransmitdate = NULL
+      WHERE cldowncode = lcclient AND cfirmnumber = icfirmnumber;
+    IF NOT FOUND THEN
+      INSERT INTO zensatro.tblldbrokclmast (cldowncode, cfirmnumber, cldintcode, cstatus, cmaker, cclientname,
+          ncommonclientnumber, dmodifieddate) VALUES (lcclient, icfirmnumber, lcint, 'I', icmaker, lcname, lnclient, localtimestamp);
+    END IF;
+  END LOOP;
+  oresult := '99Record Saved Successfully';
+END $$;

@@ -47,15 +47,18 @@ Partial Public Class ClientModificationTests
         End Try
     End Sub
     ''' <summary>The brokerage change: Refresh without a client shows the screen's message; with the firm chosen and the
-    ''' client INST01 (db/123_client_modification_inst.sql) it loads the client's brokerage set into the five grids; on a
-    ''' Branch login its queries go through the service's host.</summary>
+    ''' client INST01 (db/123_client_modification_inst.sql) it loads the client's brokerage set into the five grids; a
+    ''' changed jobbing code is saved (the grids' files go to the FTP host, sp_cmcytevoslab keeps them and puts the
+    ''' client's brokerage master up for verification) and Refresh reads it back; on a Branch login its queries and
+    ''' save go through the service's host.</summary>
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
-    Public Sub InstBrokerageChangeLoadsTheClientsBrokerage(branch As Boolean)
+    Public Sub InstBrokerageChangeLoadsAndSavesTheClientsBrokerage(branch As Boolean)
         Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
         Dim menu As WindowsApplication1.frmMenu = Nothing
         Dim button As DevExpress.XtraBars.BarItem = Nothing
+        Dim ftp As New AdminUtilitiesTests.FtpReceiver()
         Try
             menu = InstLoggedInMenu(branch)
             button = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
@@ -86,7 +89,24 @@ Partial Public Class ClientModificationTests
             Assert.Equal("EC01", rows("grconldextrabrokerage").Rows(0)("BROKCODE"))
             Assert.Equal("CB01", rows("grconldcarryforwardbrokerage").Rows(0)("BROKCODE"))
             Assert.True(CType(ctl("cmdSave"), Control).Enabled)
+
+            CType(ctl("grvwldjobbingbrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "BROKCODE", "JB09")
+            Dim save As DevExpress.XtraEditors.SimpleButton = ctl("cmdSave")
+            Assert.Equal({"Do You Want To save the Record", "Record Saved Successfully"}, OtherMastersTests.Doing(Sub() save.PerformClick()))
+            Assert.Equal(5, ftp.Received.Count)
+            Assert.False(save.Enabled)
+            InstInvoke(f, "ccboFirmnumber_Validated")
+            ctl("ctxtldclientcode").Text = "INST01"
+            InstInvoke(f, "ctxtldclientcode_Validated")
+            Assert.DoesNotContain("ZENSATRO - " & f.Text, LoginTests.Answering(Sub() refresh.PerformClick()))
+            Assert.Equal({"JB09", "JB01"}, rows("grconldjobbingbrokerage").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("BROKCODE"))).ToArray())
+            Assert.Equal(New Date(2030, 3, 31), CDate(rows("grconldjobbingbrokerage").Rows(0)("DVALIDUPTO")))
+            Assert.Equal("CB01", rows("grconldcarryforwardbrokerage").Rows(0)("BROKCODE"))
+            Dim master = OtherMastersTests.Rows("select cstatus, cclientname from tblldbrokclmast where cldowncode = 'INST01' and cfirmnumber = '1'")
+            Assert.Equal({"I", "INSTITUTION ONE FUND"}, {CStr(master.Rows(0)(0)), CStr(master.Rows(0)(1))})
         Finally
+            ftp.Dispose()
+            InstExecute("DELETE FROM zensatro.tblldbrokclmast WHERE cldowncode = 'INST01'")
             For Each kind In {"jobbingbrok", "deliverybrok", "turnover", "extracharges", "carrybrok"}
                 InstExecute("DELETE FROM zensatro.tblstcildcl" & kind & " WHERE cldowncode = 'INST01'")
             Next
