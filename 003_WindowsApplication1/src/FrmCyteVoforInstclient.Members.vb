@@ -15,8 +15,6 @@ Partial Public Class FrmCyteVoforInstclient
         grconldturnoverbrokerage.DataSource = BrokerageOf("turnover", lcFirmnumber, lcClients)
         grconldextrabrokerage.DataSource = BrokerageOf("extra", lcFirmnumber, lcClients)
         grconldcarryforwardbrokerage.DataSource = BrokerageOf("ldcarry", lcFirmnumber, lcClients)
-        cmdSave.Enabled = True
-        cmdExcel.Enabled = True
     End Sub
 
     ''' <summary>

@@ -92,8 +92,11 @@ Partial Public Class ClientModificationTests
 
             CType(ctl("grvwldjobbingbrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "BROKCODE", "JB09")
             Dim save As DevExpress.XtraEditors.SimpleButton = ctl("cmdSave")
+            ' No at the screen's question sends the files but keeps the brokerage as it was.
+            Assert.Equal({"Do You Want To save the Record"}, OtherMastersTests.Doing(Sub() save.PerformClick(), DialogResult.No))
+            Assert.Equal("JB02", OtherMastersTests.Rows("select cjobbingbrokcode from tblstcildcljobbingbrok where cldowncode = 'INST01' and cexchcode = 'BSE'").Rows(0)(0))
             Assert.Equal({"Do You Want To save the Record", "Record Saved Successfully"}, OtherMastersTests.Doing(Sub() save.PerformClick()))
-            Assert.Equal(5, ftp.Received.Count)
+            Assert.Equal(10, ftp.Received.Count)
             Assert.False(save.Enabled)
             InstInvoke(f, "ccboFirmnumber_Validated")
             ctl("ctxtldclientcode").Text = "INST01"
