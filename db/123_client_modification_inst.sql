@@ -1,8 +1,25 @@
 -- Client modifications of institutional clients (group A1-client-modification, h23b's screens).
 -- The brokerage change (FrmCyteVoforInstclient from mnuldclbrokchange) looks its L&D client up in ldfibs: one
 -- institutional client, INST01 of firm 1; its test sets the client's brokerage in the tables of db/129 and removes it.
-INSERT INTO zensatro.ldfibs (firmnumber, code, oowncode, fibsacct, fibstype, brcode)
-VALUES ('1', 'INST01', 'INST01', 'INSTITUTION ONE FUND', 'Client', 'HO');
+INSERT INTO zensatro.ldfibs (firmnumber, code, oowncode, fibsacct, fibstype, brcode, family)
+VALUES ('1', 'INST01', 'INST01', 'INSTITUTION ONE FUND', 'Client', 'HO', 'INSTFAM');
+
+-- The back office's family accounts (ldbo.famaccts over @cmldlink, with the columns the program's screens name: the
+-- brokerage change lists a branch's families from it, the L&D family master shows them) and its accounts' client
+-- types (ldbo.accountdetail: institute, warehousing, FII), which the brokerage change's client list and F2 search
+-- filter by; INST01's family and its institute flag.
+CREATE TABLE ldbo.famaccts (firmnumber varchar(10), oowncode varchar(20), fibsacct varchar(100),
+    address1 varchar(100), address2 varchar(100), address3 varchar(100), city varchar(50), pincode varchar(10),
+    country varchar(50), cstate varchar(50), brcode varchar(20), cemail varchar(100), cmobileno varchar(30), fax varchar(30),
+    cinterestcode varchar(20), comgeoacronym varchar(20), nomgeoctm numeric, ninstfamily numeric, nactive numeric,
+    nblockonly numeric, noptoutflag numeric, cstatustype varchar(20), catlasid varchar(20), cbrokpaidacct varchar(20),
+    cfundepositacct varchar(20), csharedepositacct varchar(20), cmasterfranchise varchar(20), ccountryofdomicle varchar(50),
+    cgstno varchar(20), cremarks varchar(4000), dopeningdate date, dclosedate date);
+CREATE TABLE ldbo.accountdetail (firmnumber varchar(10), oowncode varchar(20), institute varchar(1),
+    warehousing varchar(1), fii varchar(1));
+INSERT INTO ldbo.famaccts (firmnumber, oowncode, fibsacct, brcode, ninstfamily, nactive)
+VALUES ('1', 'INSTFAM', 'INSTITUTION FAMILY', 'HO', 1, 1);
+INSERT INTO ldbo.accountdetail (firmnumber, oowncode, institute, warehousing, fii) VALUES ('1', 'INST01', 'Y', 'N', 'N');
 
 -- The brokerage change's tables by the kind its Refresh and Save name (the prefixes of the Save's files): each kind's
 -- client brokerage table of db/129 and its code column.

@@ -1306,6 +1306,7 @@ Namespace DevExpress.XtraEditors
         Inherits BaseEdit
         Private ReadOnly _panel As New TableLayoutPanel
         Private _syncing As Boolean
+        Private _index As Integer = -1
         Public Event SelectedIndexChanged As EventHandler
 
         Public Sub New()
@@ -1322,12 +1323,26 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        ''' <summary>
+        ''' The chosen item: the one chosen last while it holds the edit value (items may share one value, such as the
+        ''' Nothing that designers give them), else the first item holding it.
+        ''' </summary>
         Public Property SelectedIndex As Integer
             Get
+                If _index >= 0 AndAlso _index < Properties.Items.Count AndAlso Object.Equals(Properties.Items(_index).Value, EditValue) Then Return _index
                 Return Properties.Items.GetItemIndexByValue(EditValue)
             End Get
             Set(value As Integer)
-                EditValue = If(value >= 0 AndAlso value < Properties.Items.Count, Properties.Items(value).Value, Nothing)
+                Dim before = SelectedIndex
+                _index = value
+                Dim chosen = If(value >= 0 AndAlso value < Properties.Items.Count, Properties.Items(value).Value, Nothing)
+                If Not Object.Equals(EditValue, chosen) Then
+                    EditValue = chosen
+                ElseIf before <> SelectedIndex Then
+                    UpdateDisplay()
+                    RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
+                    Properties.RaiseSelectedIndexChanged(Me)
+                End If
             End Set
         End Property
 

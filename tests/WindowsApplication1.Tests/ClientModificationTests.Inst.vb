@@ -108,23 +108,64 @@ Partial Public Class ClientModificationTests
             Dim master = OtherMastersTests.Rows("select cstatus, cclientname from tblldbrokclmast where cldowncode = 'INST01' and cfirmnumber = '1'")
             Assert.Equal({"I", "INSTITUTION ONE FUND"}, {CStr(master.Rows(0)(0)), CStr(master.Rows(0)(1))})
         Finally
-            ftp.Dispose()
-            InstExecute("DELETE FROM zensatro.tblldbrokclmast WHERE cldowncode = 'INST01'")
-            For Each kind In {"jobbingbrok", "deliverybrok", "turnover", "extracharges", "carrybrok"}
-                InstExecute("DELETE FROM zensatro.tblstcildcl" & kind & " WHERE cldowncode = 'INST01'")
-            Next
-            If menu IsNot Nothing Then
-                For Each f In menu.MdiChildren
-                    f.Dispose()
-                Next
-            End If
-            If button IsNot Nothing Then button.Enabled = True
-            InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            InstLeaveBrokerageChange(menu, button, ftp)
             If host IsNot Nothing Then
                 If Not host.HasExited Then host.Kill() : host.WaitForExit()
                 host.Dispose()
             End If
         End Try
+    End Sub
+
+    ''' <summary>The brokerage change's other selection: the firm's branch lists its families (ldbo.famaccts), the family its
+    ''' institutional clients (ldbo.accountdetail); Refresh loads the client checked in the list and Save keeps its changed
+    ''' delivery code.</summary>
+    <Fact>
+    Public Sub InstBrokerageChangeFindsItsClientsByBranchAndFamily()
+        Dim menu As WindowsApplication1.frmMenu = Nothing
+        Dim button As DevExpress.XtraBars.BarItem = Nothing
+        Dim ftp As New AdminUtilitiesTests.FtpReceiver()
+        Try
+            menu = InstLoggedInMenu()
+            button = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
+            LoginTests.Answering(Sub() button.PerformClick())
+            Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "FrmCyteVoforInstclient")
+            Dim ctl = Function(name As String) CType(f.GetType().GetProperty(name, InstAny).GetValue(f), Object)
+            ctl("ccboFirmnumber").Text = "1"
+            InstInvoke(f, "ccboFirmnumber_Validated")
+            ctl("Rdgrprecselection").SelectedIndex = 1
+            ctl("rdgrpclienttype").SelectedIndex = 0
+            ctl("ccboBranch").EditValue = "HO"
+            InstInvoke(f, "ccboBranch_Validated")
+            ctl("ccbofamily").EditValue = "INSTFAM"
+            InstInvoke(f, "ccbofamily_Validated")
+            Dim clients As DevExpress.XtraEditors.CheckedComboBoxEdit = ctl("ccboclient")
+            Assert.Equal({"INST01"}, clients.Properties.Items.Cast(Of Object).Select(Function(i) CStr(CType(i, DevExpress.XtraEditors.Controls.CheckedListBoxItem).Value)).ToArray())
+            clients.EditValue = "INST01"
+            InstExecute("INSERT INTO zensatro.tblstcildcldeliverybrok (cldowncode, cfirmnumber, cexchcode, cbooktype, cgroupcode, nprouctcode, cdeliverybrokcode, dvalidupto, dmodifieddate, cmaker, nbroktransactionno) VALUES ('INST01', '1', 'NSE', 'N', 'G1', 1, 'DB01', date '2030-03-31', now(), 'CCMADMIN', 0)")
+            Assert.Empty(OtherMastersTests.Doing(Sub() CType(ctl("cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            CType(ctl("grvwlddeliverybrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "BROKCODE", "DB07")
+            Assert.Equal({"Do You Want To save the Record", "Record Saved Successfully"}, OtherMastersTests.Doing(Sub() CType(ctl("cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            Assert.Equal("DB07", OtherMastersTests.Rows("select cdeliverybrokcode from tblstcildcldeliverybrok where cldowncode = 'INST01'").Rows.Cast(Of DataRow).Single()(0))
+        Finally
+            InstLeaveBrokerageChange(menu, button, ftp)
+        End Try
+    End Sub
+
+    ''' <summary>Stops the FTP host, removes INST01's brokerage and its brokerage master, closes the screens and logs out of a
+    ''' Branch login.</summary>
+    Private Shared Sub InstLeaveBrokerageChange(menu As WindowsApplication1.frmMenu, button As DevExpress.XtraBars.BarItem, ftp As IDisposable)
+        ftp.Dispose()
+        InstExecute("DELETE FROM zensatro.tblldbrokclmast WHERE cldowncode = 'INST01'")
+        For Each kind In {"jobbingbrok", "deliverybrok", "turnover", "extracharges", "carrybrok"}
+            InstExecute("DELETE FROM zensatro.tblstcildcl" & kind & " WHERE cldowncode = 'INST01'")
+        Next
+        If menu IsNot Nothing Then
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+        End If
+        If button IsNot Nothing Then button.Enabled = True
+        InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
     End Sub
 
     ''' <summary>Runs the program's LD_Execute on the test's own rows.</summary>
