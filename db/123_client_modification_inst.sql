@@ -43,7 +43,7 @@ BEGIN
       ' b.dvalidupto "DVALIDUPTO", p.cproductdescription "CPRODUCTDESCRIPTION", b.cgroupcode "CGROUPCODE",'
       ' b.nprouctcode "NPROUCTCODE", b.nbroktransactionno "NBROKTRANSACTIONNO", b.cldowncode "CLDOWNCODE"'
       ' FROM zensatro.%I b LEFT JOIN zensatro.tblproduct p ON p.cfirmnumber = b.cfirmnumber AND p.nproductcode = b.nprouctcode'
-      ' WHERE b.cfirmnumber = $1 AND b.cldowncode = ANY ($2) ORDER BY b.cexchcode, b.cbooktype', k.occolumn, k.octable)
+      ' WHERE b.cfirmnumber = $1 AND b.cldowncode = ANY ($2) ORDER BY b.cexchcode, b.cbooktype, b.dvalidupto', k.occolumn, k.octable)
     USING icfirmnumber, (SELECT array_agg(btrim(c)) FROM unnest(string_to_array(icldowncode, ',')) c);
   oresult := 'OK';
 END $$;

@@ -48,9 +48,9 @@ Partial Public Class ClientModificationTests
     End Sub
     ''' <summary>The brokerage change: Refresh without a client shows the screen's message; with the firm chosen and the
     ''' client INST01 (db/123_client_modification_inst.sql) it loads the client's brokerage set into the five grids; a
-    ''' changed jobbing code is saved (the grids' files go to the FTP host, sp_cmcytevoslab keeps them and puts the
-    ''' client's brokerage master up for verification) and Refresh reads it back; on a Branch login its queries and
-    ''' save go through the service's host.</summary>
+    ''' jobbing slab closed at a date and its open-ended follow-on row with a new code are saved (the grids' files go
+    ''' to the FTP host, sp_cmcytevoslab keeps them and puts the client's brokerage master up for verification) and
+    ''' Refresh reads them back; on a Branch login its queries and save go through the service's host.</summary>
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
@@ -68,6 +68,7 @@ Partial Public Class ClientModificationTests
             ctl("ccboFirmnumber").Text = "1"
             InstInvoke(f, "ccboFirmnumber_Validated")
             ctl("Rdgrprecselection").SelectedIndex = 0
+            CType(ctl("grvwldjobbingbrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedColumn = CType(ctl("grvwldjobbingbrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).Columns("CBOOKTYPE")
             Dim refresh As DevExpress.XtraEditors.SimpleButton = ctl("cmdRefresh")
             ' The screen's own message (Select Client Code) under its caption.
             Assert.Equal({"ZENSATRO - " & f.Text}, LoginTests.Answering(Sub() refresh.PerformClick()))
@@ -90,7 +91,15 @@ Partial Public Class ClientModificationTests
             Assert.Equal("CB01", rows("grconldcarryforwardbrokerage").Rows(0)("BROKCODE"))
             Assert.True(CType(ctl("cmdSave"), Control).Enabled)
 
-            CType(ctl("grvwldjobbingbrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "BROKCODE", "JB09")
+            ' The BSE slab ends on a Friday: leaving its valid-upto date adds the open-ended row, which takes the new code.
+            Dim jobbing As DevExpress.XtraGrid.Views.Grid.GridView = ctl("grvwldjobbingbrokerage")
+            jobbing.FocusedRowHandle = 0
+            jobbing.FocusedColumn = jobbing.Columns("DVALIDUPTO")
+            jobbing.SetRowCellValue(0, "DVALIDUPTO", New Date(2030, 3, 29))
+            Assert.Empty(LoginTests.Answering(Sub() jobbing.FocusedColumn = jobbing.Columns("BROKCODE")))
+            Assert.Equal(3, jobbing.RowCount)
+            Assert.Equal({"JB02", "BSE", "INST01"}, {CStr(jobbing.GetRowCellValue(2, "BROKCODE")), CStr(jobbing.GetRowCellValue(2, "CEXCHCODE")), CStr(jobbing.GetRowCellValue(2, "CLDOWNCODE"))})
+            jobbing.SetRowCellValue(2, "BROKCODE", "JB09")
             Dim save As DevExpress.XtraEditors.SimpleButton = ctl("cmdSave")
             ' No at the screen's question sends the files but keeps the brokerage as it was.
             Assert.Equal({"Do You Want To save the Record"}, OtherMastersTests.Doing(Sub() save.PerformClick(), DialogResult.No))
@@ -102,8 +111,8 @@ Partial Public Class ClientModificationTests
             ctl("ctxtldclientcode").Text = "INST01"
             InstInvoke(f, "ctxtldclientcode_Validated")
             Assert.DoesNotContain("ZENSATRO - " & f.Text, LoginTests.Answering(Sub() refresh.PerformClick()))
-            Assert.Equal({"JB09", "JB01"}, rows("grconldjobbingbrokerage").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("BROKCODE"))).ToArray())
-            Assert.Equal(New Date(2030, 3, 31), CDate(rows("grconldjobbingbrokerage").Rows(0)("DVALIDUPTO")))
+            Assert.Equal({"JB02", "JB09", "JB01"}, rows("grconldjobbingbrokerage").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("BROKCODE"))).ToArray())
+            Assert.Equal({New Date(2030, 3, 29), New Date(2999, 12, 31)}, rows("grconldjobbingbrokerage").Rows.Cast(Of DataRow).Take(2).Select(Function(r) CDate(r("DVALIDUPTO"))).ToArray())
             Assert.Equal("CB01", rows("grconldcarryforwardbrokerage").Rows(0)("BROKCODE"))
             Dim master = OtherMastersTests.Rows("select cstatus, cclientname from tblldbrokclmast where cldowncode = 'INST01' and cfirmnumber = '1'")
             Assert.Equal({"I", "INSTITUTION ONE FUND"}, {CStr(master.Rows(0)(0)), CStr(master.Rows(0)(1))})
