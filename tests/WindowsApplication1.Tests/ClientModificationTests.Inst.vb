@@ -127,7 +127,7 @@ Partial Public Class ClientModificationTests
 
     ''' <summary>The brokerage change's other selection: the firm's branch lists its families (ldbo.famaccts), the family its
     ''' institutional clients (ldbo.accountdetail); Refresh loads the client checked in the list and Save keeps its changed
-    ''' delivery code.</summary>
+    ''' delivery code; Escape clears the form and Exit closes it, each once confirmed.</summary>
     <Fact>
     Public Sub InstBrokerageChangeFindsItsClientsByBranchAndFamily()
         Dim menu As WindowsApplication1.frmMenu = Nothing
@@ -155,6 +155,12 @@ Partial Public Class ClientModificationTests
             CType(ctl("grvwlddeliverybrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "BROKCODE", "DB07")
             Assert.Equal({"Do You Want To save the Record", "Record Saved Successfully"}, OtherMastersTests.Doing(Sub() CType(ctl("cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
             Assert.Equal("DB07", OtherMastersTests.Rows("select cdeliverybrokcode from tblstcildcldeliverybrok where cldowncode = 'INST01'").Rows.Cast(Of DataRow).Single()(0))
+            ' Escape clears the form once confirmed; Exit closes it once confirmed.
+            Dim keyDown = f.GetType().GetMethod("FrmCyteVoforInstclient_KeyDown", InstAny)
+            Assert.Equal({"Do You Want To Clear the Form"}, OtherMastersTests.Doing(Sub() keyDown.Invoke(f, {f, New KeyEventArgs(Keys.Escape)})))
+            Assert.Equal("", clients.Text)
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Doing(Sub() CType(ctl("cmdExit"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            Assert.True(f.IsDisposed)
         Finally
             InstLeaveBrokerageChange(menu, button, ftp)
         End Try
