@@ -47,15 +47,18 @@ Partial Public Class ClientModificationTests
         End Try
     End Sub
     ''' <summary>The brokerage change: Refresh without a client shows the screen's message; with the firm chosen and the
-    ''' client INST01 (db/123_client_modification_inst.sql) it loads the client's brokerage set into the five grids; on a
-    ''' Branch login its queries go through the service's host.</summary>
+    ''' client INST01 (db/123_client_modification_inst.sql) it loads the client's brokerage set into the five grids; a
+    ''' jobbing slab closed at a date and its open-ended follow-on row with a new code are saved (the grids' files go
+    ''' to the FTP host, sp_cmcytevoslab keeps them and puts the client's brokerage master up for verification) and
+    ''' Refresh reads them back; on a Branch login its queries and save go through the service's host.</summary>
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
-    Public Sub InstBrokerageChangeLoadsTheClientsBrokerage(branch As Boolean)
+    Public Sub InstBrokerageChangeLoadsAndSavesTheClientsBrokerage(branch As Boolean)
         Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
         Dim menu As WindowsApplication1.frmMenu = Nothing
         Dim button As DevExpress.XtraBars.BarItem = Nothing
+        Dim ftp As New AdminUtilitiesTests.FtpReceiver()
         Try
             menu = InstLoggedInMenu(branch)
             button = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
@@ -65,6 +68,7 @@ Partial Public Class ClientModificationTests
             ctl("ccboFirmnumber").Text = "1"
             InstInvoke(f, "ccboFirmnumber_Validated")
             ctl("Rdgrprecselection").SelectedIndex = 0
+            CType(ctl("grvwldjobbingbrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedColumn = CType(ctl("grvwldjobbingbrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).Columns("CBOOKTYPE")
             Dim refresh As DevExpress.XtraEditors.SimpleButton = ctl("cmdRefresh")
             ' The screen's own message (Select Client Code) under its caption.
             Assert.Equal({"ZENSATRO - " & f.Text}, LoginTests.Answering(Sub() refresh.PerformClick()))
@@ -86,22 +90,97 @@ Partial Public Class ClientModificationTests
             Assert.Equal("EC01", rows("grconldextrabrokerage").Rows(0)("BROKCODE"))
             Assert.Equal("CB01", rows("grconldcarryforwardbrokerage").Rows(0)("BROKCODE"))
             Assert.True(CType(ctl("cmdSave"), Control).Enabled)
+
+            ' The BSE slab ends on a Friday: leaving its valid-upto date adds the open-ended row, which takes the new code.
+            Dim jobbing As DevExpress.XtraGrid.Views.Grid.GridView = ctl("grvwldjobbingbrokerage")
+            jobbing.FocusedRowHandle = 0
+            jobbing.FocusedColumn = jobbing.Columns("DVALIDUPTO")
+            jobbing.SetRowCellValue(0, "DVALIDUPTO", New Date(2030, 3, 29))
+            Assert.Empty(LoginTests.Answering(Sub() jobbing.FocusedColumn = jobbing.Columns("BROKCODE")))
+            Assert.Equal(3, jobbing.RowCount)
+            Assert.Equal({"JB02", "BSE", "INST01"}, {CStr(jobbing.GetRowCellValue(2, "BROKCODE")), CStr(jobbing.GetRowCellValue(2, "CEXCHCODE")), CStr(jobbing.GetRowCellValue(2, "CLDOWNCODE"))})
+            jobbing.SetRowCellValue(2, "BROKCODE", "JB09")
+            Dim save As DevExpress.XtraEditors.SimpleButton = ctl("cmdSave")
+            ' No at the screen's question sends the files but keeps the brokerage as it was.
+            Assert.Equal({"Do You Want To save the Record"}, OtherMastersTests.Doing(Sub() save.PerformClick(), DialogResult.No))
+            Assert.Equal("JB02", OtherMastersTests.Rows("select cjobbingbrokcode from tblstcildcljobbingbrok where cldowncode = 'INST01' and cexchcode = 'BSE'").Rows(0)(0))
+            Assert.Equal({"Do You Want To save the Record", "Record Saved Successfully"}, OtherMastersTests.Doing(Sub() save.PerformClick()))
+            Assert.Equal(10, ftp.Received.Count)
+            Assert.False(save.Enabled)
+            InstInvoke(f, "ccboFirmnumber_Validated")
+            ctl("ctxtldclientcode").Text = "INST01"
+            InstInvoke(f, "ctxtldclientcode_Validated")
+            Assert.DoesNotContain("ZENSATRO - " & f.Text, LoginTests.Answering(Sub() refresh.PerformClick()))
+            Assert.Equal({"JB02", "JB09", "JB01"}, rows("grconldjobbingbrokerage").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("BROKCODE"))).ToArray())
+            Assert.Equal({New Date(2030, 3, 29), New Date(2999, 12, 31)}, rows("grconldjobbingbrokerage").Rows.Cast(Of DataRow).Take(2).Select(Function(r) CDate(r("DVALIDUPTO"))).ToArray())
+            Assert.Equal("CB01", rows("grconldcarryforwardbrokerage").Rows(0)("BROKCODE"))
+            Dim master = OtherMastersTests.Rows("select cstatus, cclientname from tblldbrokclmast where cldowncode = 'INST01' and cfirmnumber = '1'")
+            Assert.Equal({"I", "INSTITUTION ONE FUND"}, {CStr(master.Rows(0)(0)), CStr(master.Rows(0)(1))})
         Finally
-            For Each kind In {"jobbingbrok", "deliverybrok", "turnover", "extracharges", "carrybrok"}
-                InstExecute("DELETE FROM zensatro.tblstcildcl" & kind & " WHERE cldowncode = 'INST01'")
-            Next
-            If menu IsNot Nothing Then
-                For Each f In menu.MdiChildren
-                    f.Dispose()
-                Next
-            End If
-            If button IsNot Nothing Then button.Enabled = True
-            InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            InstLeaveBrokerageChange(menu, button, ftp)
             If host IsNot Nothing Then
                 If Not host.HasExited Then host.Kill() : host.WaitForExit()
                 host.Dispose()
             End If
         End Try
+    End Sub
+
+    ''' <summary>The brokerage change's other selection: the firm's branch lists its families (ldbo.famaccts), the family its
+    ''' institutional clients (ldbo.accountdetail); Refresh loads the client checked in the list and Save keeps its changed
+    ''' delivery code; Escape clears the form and Exit closes it, each once confirmed.</summary>
+    <Fact>
+    Public Sub InstBrokerageChangeFindsItsClientsByBranchAndFamily()
+        Dim menu As WindowsApplication1.frmMenu = Nothing
+        Dim button As DevExpress.XtraBars.BarItem = Nothing
+        Dim ftp As New AdminUtilitiesTests.FtpReceiver()
+        Try
+            menu = InstLoggedInMenu()
+            button = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
+            LoginTests.Answering(Sub() button.PerformClick())
+            Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "FrmCyteVoforInstclient")
+            Dim ctl = Function(name As String) CType(f.GetType().GetProperty(name, InstAny).GetValue(f), Object)
+            ctl("ccboFirmnumber").Text = "1"
+            InstInvoke(f, "ccboFirmnumber_Validated")
+            ctl("Rdgrprecselection").SelectedIndex = 1
+            ctl("rdgrpclienttype").SelectedIndex = 0
+            ctl("ccboBranch").EditValue = "HO"
+            InstInvoke(f, "ccboBranch_Validated")
+            ctl("ccbofamily").EditValue = "INSTFAM"
+            InstInvoke(f, "ccbofamily_Validated")
+            Dim clients As DevExpress.XtraEditors.CheckedComboBoxEdit = ctl("ccboclient")
+            Assert.Equal({"INST01"}, clients.Properties.Items.Cast(Of Object).Select(Function(i) CStr(CType(i, DevExpress.XtraEditors.Controls.CheckedListBoxItem).Value)).ToArray())
+            clients.EditValue = "INST01"
+            InstExecute("INSERT INTO zensatro.tblstcildcldeliverybrok (cldowncode, cfirmnumber, cexchcode, cbooktype, cgroupcode, nprouctcode, cdeliverybrokcode, dvalidupto, dmodifieddate, cmaker, nbroktransactionno) VALUES ('INST01', '1', 'NSE', 'N', 'G1', 1, 'DB01', date '2030-03-31', now(), 'CCMADMIN', 0)")
+            Assert.Empty(OtherMastersTests.Doing(Sub() CType(ctl("cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            CType(ctl("grvwlddeliverybrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "BROKCODE", "DB07")
+            Assert.Equal({"Do You Want To save the Record", "Record Saved Successfully"}, OtherMastersTests.Doing(Sub() CType(ctl("cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            Assert.Equal("DB07", OtherMastersTests.Rows("select cdeliverybrokcode from tblstcildcldeliverybrok where cldowncode = 'INST01'").Rows.Cast(Of DataRow).Single()(0))
+            ' Escape clears the form once confirmed; Exit closes it once confirmed.
+            Dim keyDown = f.GetType().GetMethod("FrmCyteVoforInstclient_KeyDown", InstAny)
+            Assert.Equal({"Do You Want To Clear the Form"}, OtherMastersTests.Doing(Sub() keyDown.Invoke(f, {f, New KeyEventArgs(Keys.Escape)})))
+            Assert.Equal("", clients.Text)
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Doing(Sub() CType(ctl("cmdExit"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            Assert.True(f.IsDisposed)
+        Finally
+            InstLeaveBrokerageChange(menu, button, ftp)
+        End Try
+    End Sub
+
+    ''' <summary>Stops the FTP host, removes INST01's brokerage and its brokerage master, closes the screens and logs out of a
+    ''' Branch login.</summary>
+    Private Shared Sub InstLeaveBrokerageChange(menu As WindowsApplication1.frmMenu, button As DevExpress.XtraBars.BarItem, ftp As IDisposable)
+        ftp.Dispose()
+        InstExecute("DELETE FROM zensatro.tblldbrokclmast WHERE cldowncode = 'INST01'")
+        For Each kind In {"jobbingbrok", "deliverybrok", "turnover", "extracharges", "carrybrok"}
+            InstExecute("DELETE FROM zensatro.tblstcildcl" & kind & " WHERE cldowncode = 'INST01'")
+        Next
+        If menu IsNot Nothing Then
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+        End If
+        If button IsNot Nothing Then button.Enabled = True
+        InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
     End Sub
 
     ''' <summary>Runs the program's LD_Execute on the test's own rows.</summary>
