@@ -9,8 +9,8 @@ Partial Public Class frmBankDetailMaster
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Dim LdMenuToolbar As LDToolBar
-    Dim LdComFunc As LDcommonFunctions
+    Dim LdMenuToolbar As New LDToolBar
+    Dim LdComFunc As New LDcommonFunctions
     Dim Pstate As String
     Dim MCINCODE As String
     Dim MCTRTY As String
@@ -236,7 +236,7 @@ Partial Public Class frmBankDetailMaster
     ''' Leaves add/edit mode. It enables menu items except those tagged "E", locks both grids and
     ''' reloads the current client. Any unsaved grid edits are lost.
     ''' </summary>
-    Private Sub bh_cancel()
+    Private Sub bh_cancel() Handles Me.RaiseCCancel
         Try
             Pstate = ""
             LdMenuToolbar.LD_EnableDisableToolBar(brMainMenu, "E")

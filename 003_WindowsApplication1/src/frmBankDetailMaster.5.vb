@@ -15,9 +15,9 @@ Partial Public Class frmBankDetailMaster
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Dim myditoolbar As LDToolBar
+    Dim myditoolbar As New LDToolBar
     Dim tbBankDetailmast As DataTable
-    Dim myFunctions As LDcommonFunctions
+    Dim myFunctions As New LDcommonFunctions
 
     Public Event RaiseCadd As RaiseCaddEventHandler
     Public Event RaiseCSave As RaiseCSaveEventHandler
@@ -26,17 +26,17 @@ Partial Public Class frmBankDetailMaster
     Public Event RaiseCClose As RaiseCCloseEventHandler
     Public Event RaiseCHelp As RaiseCHelpEventHandler
 
-    Private RepositoryItemLookUpEdit10 As RepositoryItemLookUpEdit
-    Private repluproddesc As RepositoryItemLookUpEdit
-    Private grcdmfcdsltype As RepositoryItemGridLookUpEdit
-    Private grcdmfdefmode As RepositoryItemGridLookUpEdit
-    Private grvdmfpoaflag As RepositoryItemLookUpEdit
-    Private ImageComboBommodetype As RepositoryItemImageComboBox
-    Private ImageComboUpdDefCdsl As RepositoryItemImageComboBox
-    Private RepositoryItemCheckEdit1 As RepositoryItemCheckEdit
-    Private RepositoryItemTextEdit14 As RepositoryItemTextEdit
-    Friend RepositoryItemGridLookUpEdit2 As RepositoryItemGridLookUpEdit
-    Friend RepositoryItemGridLookUpEdit8 As RepositoryItemGridLookUpEdit
+    Private RepositoryItemLookUpEdit10 As New RepositoryItemLookUpEdit
+    Private repluproddesc As New RepositoryItemLookUpEdit
+    Private grcdmfcdsltype As New RepositoryItemGridLookUpEdit
+    Private grcdmfdefmode As New RepositoryItemGridLookUpEdit
+    Private grvdmfpoaflag As New RepositoryItemLookUpEdit
+    Private ImageComboBommodetype As New RepositoryItemImageComboBox
+    Private ImageComboUpdDefCdsl As New RepositoryItemImageComboBox
+    Private RepositoryItemCheckEdit1 As New RepositoryItemCheckEdit
+    Private RepositoryItemTextEdit14 As New RepositoryItemTextEdit
+    Friend RepositoryItemGridLookUpEdit2 As New RepositoryItemGridLookUpEdit
+    Friend RepositoryItemGridLookUpEdit8 As New RepositoryItemGridLookUpEdit
     Private CliAcNo As Integer
     Private strsearchbankacno As String
 
@@ -135,7 +135,7 @@ Partial Public Class frmBankDetailMaster
             ckEditChkItem.NullText = CType(0, Decimal)
             ckEditChkItem.CheckStyle = CheckStyles.Standard
 
-            RepositoryItemTextEdit14.CharacterCasing = CharacterCasing.Upper
+            RepositoryItemTextEdit14.CharacterCasing = DevExpress.XtraEditors.Controls.CharacterCasing.Upper
             stbarMaker.Caption = gstrLoginName
             cdslBankStatusload()
             If tbBankDetailmast.Rows.Count > 0 Then

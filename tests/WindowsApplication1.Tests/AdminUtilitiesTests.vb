@@ -39,7 +39,7 @@ Public Class AdminUtilitiesTests
 
     ''' <summary>Runs the action answering Yes to each question the program asks (and picking the file in a file
     ''' dialog); gives the texts it showed.</summary>
-    Private Shared Function AnsweringYes(action As Action, Optional file As String = Nothing) As List(Of String)
+    Friend Shared Function AnsweringYes(action As Action, Optional file As String = Nothing) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()

@@ -1,0 +1,63 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' Client Bank Change (frmBankDetailMaster, helper h23c's part): the client BNKMOD01, entered through the client master's
+' save with one bank account (db/135_bank_modification.sql), as the menu item opens the screen after an HO login.
+Partial Public Class ClientModificationTests
+
+    ''' <summary>The client code loads the client's bank rows; Edit changes the account's IFSC and Add adds another
+    ''' account, each saved on Yes and read back into the grid from the database.</summary>
+    <Fact>
+    Public Sub BankChangeLoadsChangesAndAddsTheClientsBanks()
+        Dim menu = InstLoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldBankModification", InstAny).GetValue(menu)
+        Try
+            Assert.Empty(LoginTests.Answering(Sub() button.PerformClick()))
+            Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmBankDetailMaster")
+            Dim ctl = Function(name As String) As Object
+                          Dim p = f.GetType().GetProperty(name, InstAny)
+                          Return If(p IsNot Nothing, p.GetValue(f), f.GetType().GetField(name, InstAny).GetValue(f))
+                      End Function
+            Dim toolbar = Function(name As String) As List(Of String)
+                              Dim item = CType(ctl("brMainMenu"), DevExpress.XtraBars.BarManager).Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name)
+                              Return AdminUtilitiesTests.AnsweringYes(Sub() item.PerformClick())
+                          End Function
+            Dim rows = Function() CType(CType(ctl("grConldbankdetails"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows.Cast(Of DataRow).ToList()
+
+            ctl("ctxtclientcode").Text = "BNKMOD01"
+            LoginTests.Answering(Sub() f.GetType().GetMethod("ctxtclientcode_Validated", InstAny).Invoke(f, {ctl("ctxtclientcode"), EventArgs.Empty}))
+            Assert.Equal("BANK CHANGER", ctl("ctxtClientName").Text)
+            Assert.Equal({"50100012345"}, rows().Select(Function(r) CStr(r("LEBAD_BENEF_ACCT_NO"))).ToArray())
+            Assert.Equal("HDFC0000001", ctl("ctxtldbrcode").Text)
+
+            Assert.Empty(toolbar("Edit"))
+            Assert.True(CType(ctl("ctxtldbrcode"), Control).Enabled)
+            ctl("ctxtldbrcode").Text = "HDFC0000999"
+            Dim saved = toolbar("Save")
+            Assert.Contains("Are you sure to save data", saved)
+            Assert.Contains("Bank A/c 50100012345 changed", saved)
+            Assert.Equal("HDFC0000999", rows().Single()("LEBAD_BENEF_ACCT_IFSC_CODE"))
+            Assert.False(CType(ctl("ctxtldbrcode"), Control).Enabled)
+
+            toolbar("Add")
+            Assert.Equal("", ctl("ctxtldbankacno").Text)
+            ctl("leldBankName").EditValue = "ICIC"
+            ctl("leldBankName").Text = "ICICI BANK"
+            ctl("ctxtldbankacno").Text = "00012345678"
+            ctl("leldbankactype").EditValue = "CA"
+            ctl("ctxtldbrcode").Text = "ICIC0000001"
+            ctl("ctxtldbankmicr").Text = "400229001"
+            Assert.Contains("Bank A/c 00012345678 added", toolbar("Save"))
+            Dim added = rows().Single(Function(r) CStr(r("LEBAD_BENEF_ACCT_NO")) = "00012345678")
+            Assert.Equal({"ICIC", "CA", "ICIC0000001", "400229001"}, {added("LEBAD_BENEF_BANK_CODE"), added("LEBAD_BENEF_ACCT_TYPE"), added("LEBAD_BENEF_ACCT_IFSC_CODE"), added("LEBAD_BENEF_MICR_CODE")})
+            Assert.Equal(2, rows().Count)
+        Finally
+            InstExecute("DELETE FROM zensatro.tblldclbankdetails WHERE cbankcode = 'ICIC' AND cbankaccountnumber = '00012345678'")
+            InstExecute("UPDATE zensatro.tblldclbankdetails SET cifsccode = 'HDFC0000001' WHERE cbankaccountnumber = '50100012345'")
+            For Each x In menu.MdiChildren
+                x.Dispose()
+            Next
+            button.Enabled = True
+        End Try
+    End Sub
+End Class
