@@ -6,10 +6,14 @@ Imports Xunit
 Partial Public Class ClientModificationTests
 
     ''' <summary>The client code loads the client's bank rows; Edit changes the account's IFSC and Add adds another
-    ''' account, each saved on Yes and read back into the grid from the database.</summary>
-    <Fact>
-    Public Sub BankChangeLoadsChangesAndAddsTheClientsBanks()
-        Dim menu = InstLoggedInMenu()
+    ''' account, each saved on Yes and read back into the grid from the database; on a Branch login through the service's
+    ''' host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub BankChangeLoadsChangesAndAddsTheClientsBanks(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu = InstLoggedInMenu(branch)
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldBankModification", InstAny).GetValue(menu)
         Try
             Assert.Empty(LoginTests.Answering(Sub() button.PerformClick()))
@@ -58,6 +62,11 @@ Partial Public Class ClientModificationTests
                 x.Dispose()
             Next
             button.Enabled = True
+            InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            If host IsNot Nothing Then
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                host.Dispose()
+            End If
         End Try
     End Sub
 End Class
