@@ -1,4 +1,4 @@
-' Members that frmBankDetailMaster's load, display and save pieces (.4, .5, .22) call and no file declares: the
+' Members that frmBankDetailMaster's load, display, save and close pieces (.3, .4, .5, .22) call and no file declares: the
 ' names of the other programs these pieces come from, each with only what its callers use, handing on to this
 ' program's own helpers. The client's bank rows are the client master's (tblldclbankdetails), read and changed
 ' through db/135_bank_modification.sql.
@@ -22,6 +22,38 @@ Partial Public Class frmBankDetailMaster
     Private ReadOnly ServiceIPAddress As String = ""
     Private ReadOnly strUserBackenIP As String = ""
     Private ReadOnly strServerList() As String = {""}
+
+    ' The close and browse piece (.3): its close flags, the screen's own connection of the other program (never opened
+    ' here: this program's screens share the login's), its toolbar and common functions under other names, its
+    ' multi-firm builder (TORVEDOR's) and the other program's database name.
+    Private FlagtoCloseForm As Boolean
+    Private exitFlag As Boolean
+    Private mainFlag As Boolean
+    Private M_WhereCondition_Report As String
+    Private objPropert As Object
+    Private m_Property As New LDcommonFunctions
+    Private objComm As New LDToolBar
+    Private ReadOnly objConnection As New TORVEDOR.clsconnection
+    Private ReadOnly ClsLDVAR As New TORVEDOR.clsClientMaster
+    Private ReadOnly gb_CCMDB As String = ""
+    Private cfeildbankaccnoenter As String = ""
+    Private lgenrateinsertmultifirm As Boolean
+    Private cfunselectdbfirm As String
+    Private ReadOnly repeditldfirmnamechkBOX As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Private gc_CELEID_CODE As String
+    Private mcStatusString As String
+    Private mcEditBankAccNo As String
+    Private mcCurrentBankAccNo As String
+
+    ''' <summary>The client of the code chosen in the browse or search, shown as the code box shows it.</summary>
+    Private Sub CallMainBrow(ByVal pcCode As String)
+        FillClientDetails(pcCode)
+    End Sub
+
+    ''' <summary>The rows of the other program's query through this program's connection.</summary>
+    Private Function Fnar_FillDataTable(ByVal pcSql As String, ByVal pcDatabase As String) As DataTable
+        Return LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), "")
+    End Function
 
     ''' <summary>The signed-in user, the maker the status bar shows.</summary>
     Private ReadOnly Property gstrLoginName As String

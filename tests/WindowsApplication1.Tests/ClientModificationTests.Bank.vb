@@ -6,8 +6,8 @@ Imports Xunit
 Partial Public Class ClientModificationTests
 
     ''' <summary>The client code loads the client's bank rows; Edit changes the account's IFSC and Add adds another
-    ''' account, each saved on Yes and read back into the grid from the database; on a Branch login through the service's
-    ''' host.</summary>
+    ''' account, each saved on Yes and read back into the grid from the database, and Close closes it; on a Branch login
+    ''' through the service's host.</summary>
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
@@ -55,6 +55,11 @@ Partial Public Class ClientModificationTests
             Dim added = rows().Single(Function(r) CStr(r("LEBAD_BENEF_ACCT_NO")) = "00012345678")
             Assert.Equal({"ICIC", "CA", "ICIC0000001", "400229001"}, {added("LEBAD_BENEF_BANK_CODE"), added("LEBAD_BENEF_ACCT_TYPE"), added("LEBAD_BENEF_ACCT_IFSC_CODE"), added("LEBAD_BENEF_MICR_CODE")})
             Assert.Equal(2, rows().Count)
+
+            ' Close asks and, on Yes, closes the screen and gives the menu item back.
+            Assert.Equal({"Do you want to close this form?"}, toolbar("Close"))
+            Assert.True(f.IsDisposed)
+            Assert.True(button.Enabled)
         Finally
             InstExecute("DELETE FROM zensatro.tblldclbankdetails WHERE cbankcode = 'ICIC' AND cbankaccountnumber = '00012345678'")
             InstExecute("UPDATE zensatro.tblldclbankdetails SET cifsccode = 'HDFC0000001' WHERE cbankaccountnumber = '50100012345'")
