@@ -56,6 +56,15 @@ Partial Public Class ClientModificationTests
             Assert.Equal({"ICIC", "CA", "ICIC0000001", "400229001"}, {added("LEBAD_BENEF_BANK_CODE"), added("LEBAD_BENEF_ACCT_TYPE"), added("LEBAD_BENEF_ACCT_IFSC_CODE"), added("LEBAD_BENEF_MICR_CODE")})
             Assert.Equal(2, rows().Count)
 
+            ' The same account again is refused; Escape drops the entry and shows the saved rows again.
+            toolbar("Add")
+            ctl("leldBankName").EditValue = "ICIC"
+            ctl("ctxtldbankacno").Text = "00012345678"
+            Assert.Contains("Bank A/c 00012345678 already exists for the client", toolbar("Save"))
+            Assert.Equal({"Are you sure to cancel"}, AdminUtilitiesTests.AnsweringYes(Sub() f.GetType().GetMethod("frmBankDetailMaster_KeyDown", InstAny).Invoke(f, {f, New KeyEventArgs(Keys.Escape)})))
+            Assert.False(CType(ctl("ctxtldbankacno"), Control).Enabled)
+            Assert.Equal("50100012345", ctl("ctxtldbankacno").Text)
+
             ' Close asks and, on Yes, closes the screen and gives the menu item back.
             Assert.Equal({"Do you want to close this form?"}, toolbar("Close"))
             Assert.True(f.IsDisposed)
