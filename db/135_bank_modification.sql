@@ -19,7 +19,7 @@ END $$;
 
 -- The save's page (InsertUpdate.aspx): after its tag, the fields in the order the screen sends them. State A adds
 -- the account to the client's banks (under the client's L&D firm), E changes the client's account of that bank and
--- number. Replies OK and a message, else NO and the reason, as the screen reads the first two characters.
+-- number (its bank, and so the bank's name, stays). Replies OK and a message, else NO and the reason, as the screen reads the first two characters.
 CREATE PROCEDURE zensatro.insertupdate(OUT oresult varchar, itag varchar, istate varchar, iclientcode varchar,
     icorres varchar, iincode varchar, itrty varchar, idpid varchar, ibankcode varchar, ibankname varchar,
     iacctno varchar, iaccttype varchar, iifsc varchar, imicr varchar, ipoaflag varchar, iproduct varchar,
@@ -45,7 +45,7 @@ BEGIN
         ipoaflag, nullif(iproduct, '')::numeric, idefaultmode);
     oresult := 'OKBank A/c ' || iacctno || ' added'; RETURN;
   ELSIF trim(istate) = 'E' THEN
-    UPDATE zensatro.tblldclbankdetails SET cbankname = ibankname, nbankaccounttype = nullif(iaccttype, '')::integer,
+    UPDATE zensatro.tblldclbankdetails SET nbankaccounttype = nullif(iaccttype, '')::integer,
         cifsccode = iifsc, cbankmicrcode = imicr, crtgsname = inameasperbank, cpoagiven = ipoaflag,
         nproductcode = nullif(iproduct, '')::numeric, cdefaultmode = idefaultmode
       WHERE ncommonclientnumber = n AND cbankcode = ibankcode AND cbankaccountnumber = iacctno;

@@ -40,7 +40,7 @@ Partial Public Class ClientModificationTests
             Dim saved = toolbar("Save")
             Assert.Contains("Are you sure to save data", saved)
             Assert.Contains("Bank A/c 50100012345 changed", saved)
-            Assert.Equal("HDFC0000999", rows().Single()("LEBAD_BENEF_ACCT_IFSC_CODE"))
+            Assert.Equal({"HDFC BANK", "HDFC0000999"}, {rows().Single()("LEBAD_BENEF_BANK_NAME"), rows().Single()("LEBAD_BENEF_ACCT_IFSC_CODE")})
             Assert.False(CType(ctl("ctxtldbrcode"), Control).Enabled)
 
             toolbar("Add")
