@@ -71,6 +71,7 @@ Partial Public Class frmBankDetailMaster
         Dim ldtClient = TryCast(LD_ExecProcedure("ZENSATRO.sp_clientmasterrecord", loFields, gcUserId, gcUserPass, gcDataString(0), 3), DataTable)
         mcclientcode = ""
         ctxtClientName.Text = ""
+        leAcType.EditValue = Nothing
         If ldtClient IsNot Nothing AndAlso ldtClient.Rows.Count > 0 Then
             mcclientcode = ldtClient.Rows(0).Item("cclientcode").ToString()
             ctxtClientName.Text = ldtClient.Rows(0).Item("cclientname").ToString()
@@ -153,18 +154,13 @@ Partial Public Class frmBankDetailMaster
         Return ExecProcedure("ZENSATRO." & IO.Path.GetFileNameWithoutExtension(pcPage), paFields, gcUserId, gcUserPass, gcDataString(0), pnMode)
     End Function
 
-    ''' <summary>
-    ''' The mutual fund banks, which this program keeps in no table apart from the client's banks (the grid): none, so
-    ''' the load shows no first one.
-    ''' </summary>
+    ''' <summary>The mutual fund banks, which this program keeps in no table apart from the client's banks: none.</summary>
     Private Sub MFBankdetailsload()
         tbBankDetailmast = New DataTable
-        tbBankDetailmast.Columns.Add("BANK_CODE")
-        grConMFBankDetails.DataSource = tbBankDetailmast
     End Sub
-    ''' <summary>The mutual fund bank of this code in its fields.</summary>
+    ''' <summary>The mutual fund bank of this code in its box.</summary>
     Private Sub MFBankdetailsdisp(ByVal pcBankCode As String)
-        If tbBankDetailmast.Select("BANK_CODE = '" & pcBankCode.Replace("'", "''") & "'").Length > 0 Then leMFBankName.EditValue = pcBankCode
+        leMFBankName.EditValue = pcBankCode
     End Sub
     ' The bank status box and the customer UID look-ups show only under the other program's setting 16, which this
     ' program does not give (gobjSettings): the load has no list to give them.
