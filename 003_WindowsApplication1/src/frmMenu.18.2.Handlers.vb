@@ -78,12 +78,6 @@ Partial Public Class frmMenu
         mnuimpNSDLCorporateSign.Enabled = False
     End Sub
 
-    Private Sub mnuinstclmastnew_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuinstclmastnew.ItemClick
-        frmclmastinst.MdiParent = Me
-        frmclmastinst.Show()
-        mnuinstclmastnew.Enabled = False
-    End Sub
-
     Private Sub mnuCKYCDataReconcile_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCKYCDataReconcile.ItemClick
 
         Const cModule As String = "CKYCConsentsetting"

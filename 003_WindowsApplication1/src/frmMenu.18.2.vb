@@ -152,4 +152,10 @@ Partial Public Class frmMenu
         FrmBrokFileGen.MdiParent = Me
         FrmBrokFileGen.Show()
     End Sub
+
+    Private Sub mnuinstclmastnew_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuinstclmastnew.ItemClick
+        frmclmastinst.MdiParent = Me
+        frmclmastinst.Show()
+        mnuinstclmastnew.Enabled = False
+    End Sub
 End Class

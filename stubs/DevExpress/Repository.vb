@@ -534,6 +534,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function CreateEditor() As BaseEdit
             Return New LookUpEdit()
         End Function
+        ''' <summary>The extra key that opens the popup, beside the usual ones.</summary>
+        Public Property AddShortcut As DevExpress.Utils.KeyShortcut = DevExpress.Utils.KeyShortcut.Empty
     End Class
 
     Public Class RepositoryItemCheckedComboBoxEdit
