@@ -72,23 +72,6 @@ Partial Public Class frmMenu
     End Sub
 
 
-    Private Sub mnulduccregistration_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulduccregistration.ItemClick
-        Dim lcmenuname As String = "RalsaRioRegistration"
-        Dim lcformName As String = ""
-
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            FrmRalsaRioRegistration.MdiParent = Me
-            FrmRalsaRioRegistration.Show()
-            mnulduccregistration.Enabled = False
-        End If
-    End Sub
-
     Private Sub mnuPOAExport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPOAExport.ItemClick
         Dim lcmenuname As String = "ExportPOA"
         Dim lcformName As String = "Export POA Details"

@@ -118,7 +118,7 @@ Partial Public Class FrmRalsaRioRegistration
             ' where LDS_FIRM_NO is not null. DISTINCT collapses firms with several setup rows into
             ' one entry. TO_CHAR makes the firm number text, so the lookup compares it as a
             ' string.
-            Dim Withfirmno As String = "SELECT DISTINCT TO_CHAR(LDM.LDM_FIRM_NO) as LDM_FIRM_NO,LDM.LDM_FIRM_NAME_1 as LDM_FIRM_NAME_1,(CASE WHEN LDS.LDS_FIRM_NO is not null than 'N' else 'Y' end)as LDS_FIRM_NAME FROM EZCCM.LD_MASTER_RW_V LDM LEFT OUTER JOIN EZCCM.LD_SETUP_RW_V LDS ON LDM.LDM_FIRM_NO = LDS.LDS_FIRM_NO WHERE LDS.LDS_FIRM_NO is not null"
+            Dim Withfirmno As String = "SELECT DISTINCT TO_CHAR(LDM.LDM_FIRM_NO) as LDM_FIRM_NO,LDM.LDM_FIRM_NAME_1 as LDM_FIRM_NAME_1,(CASE WHEN LDS.LDS_FIRM_NO is not null then 'N' else 'Y' end)as LDS_FIRM_NAME FROM EZCCM.LD_MASTER_RW_V LDM LEFT OUTER JOIN EZCCM.LD_SETUP_RW_V LDS ON LDM.LDM_FIRM_NO = LDS.LDS_FIRM_NO WHERE LDS.LDS_FIRM_NO is not null"
             ' The firm filter, logging and encryption apply only when otherdb is 1. In every other
             ' mode the query goes out exactly as built above.
             If mcGlobal.otherdb = 1 Then

@@ -1038,6 +1038,11 @@ Namespace DevExpress.XtraEditors
                                        End Sub
             Return list
         End Function
+
+        ''' <summary>Unchecks every item and empties the value.</summary>
+        Public Sub Clear()
+            SetAll(False)
+        End Sub
     End Class
 
     ''' <summary>The base of the check editors, as screens name it in casts.</summary>

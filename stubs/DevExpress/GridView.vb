@@ -1188,6 +1188,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event CustomFilterDialog As CustomFilterDialogEventHandler
         Public Event CustomFilterDisplayText As Global.DevExpress.XtraEditors.Controls.ConvertEditValueEventHandler
         Public Event CustomRowFilter As Global.DevExpress.XtraGrid.Views.Base.RowFilterEventHandler
+        ''' <summary>Raised as a group row is drawn; the stand-in shows no group rows, so it raises none.</summary>
+        Public Event CustomDrawGroupRow As Global.DevExpress.XtraGrid.Views.Base.RowObjectCustomDrawEventHandler
+
+        ''' <summary>The value a group row groups by: the stand-in shows no group rows, so it is the row's own cell.</summary>
+        Public Function GetGroupRowValue(rowHandle As Integer, column As GridColumn) As Object
+            Return GetRowCellValue(rowHandle, column)
+        End Function
     End Class
 
     Public Class CustomFilterDialogEventArgs
@@ -1211,6 +1218,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Base
+    ''' <summary>A row drawn by its view (a group row): its handle, its view info and its appearance.</summary>
+    Public Class RowObjectCustomDrawEventArgs
+        Inherits EventArgs
+        Public Property RowHandle As Integer
+        Public Property Info As Object
+        Public ReadOnly Property Appearance As New AppearanceObject
+        Public Property Handled As Boolean
+    End Class
+
+    Public Delegate Sub RowObjectCustomDrawEventHandler(sender As Object, e As RowObjectCustomDrawEventArgs)
+
     ''' <summary>The filter of a view; Clear removes it.</summary>
     Public Class ViewFilter
         Private ReadOnly _view As ColumnView
@@ -1252,6 +1270,12 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         HScrollBar
         ColumnFilterButton
     End Enum
+
+    ''' <summary>What a group row shows: the column it groups by and its text.</summary>
+    Public Class GridGroupRowInfo
+        Public Property Column As GridColumn
+        Public Property GroupText As String
+    End Class
 
     ''' <summary>What is under a point of a grid view.</summary>
     Public Class GridHitInfo
