@@ -30,13 +30,6 @@ Partial Public Class frmMenu
         frmComRptLet.Show()
     End Sub
 
-    Private Sub mnuAddressMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAddressMast.ItemClick
-        MainformDisplay()
-        frmAddressChangeMaster.MdiParent = Me
-        frmAddressChangeMaster.Show()
-        mnuAddressMast.Enabled = False
-    End Sub
-
     Private Sub mnuRptRENRIZALet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptRENRIZALet.ItemClick
         frmComRptLet.MdiParent = Me
         frmComRptLet.pnMenuIndex = 17

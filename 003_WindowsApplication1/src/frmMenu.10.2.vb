@@ -169,4 +169,10 @@ Partial Public Class frmMenu
         mnuSetupAccounts.Enabled = False
     End Sub
 
+    Private Sub mnuAddressMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAddressMast.ItemClick
+        MainformDisplay()
+        frmAddressChangeMaster.MdiParent = Me
+        frmAddressChangeMaster.Show()
+        mnuAddressMast.Enabled = False
+    End Sub
 End Class

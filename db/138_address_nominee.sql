@@ -1,0 +1,10 @@
+-- Client address modification and nominee details (client screen group A1-client-modification, its address and
+-- nominee half): two clients entered as the client master keeps them (common client numbers 1381-1382), which the
+-- address change's navigator pages through.
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype,
+    cclientstatus) VALUES
+(1381, 'AC1381', 'KAVITA DESHPANDE', current_date, 1, 'T'),
+(1382, 'AC1382', 'ANIL JOSHI', current_date, 1, 'T');
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cfirstname, clastname, cpannumber) VALUES
+(1381, 'KAVITA', 'DESHPANDE', 'ABCPD1381K'), (1382, 'ANIL', 'JOSHI', 'ABCPJ1382L');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber) VALUES (1381, 'HO', ''), (1382, 'HO', '');

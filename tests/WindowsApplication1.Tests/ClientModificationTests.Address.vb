@@ -1,0 +1,47 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' Client Address Modification (frmAddressChangeMaster) as frmMenu opens it for the seeded user after the HO login.
+Partial Public Class ClientModificationTests
+
+    ''' <summary>Its menu item opens the screen, whose Load lists the clients of the client master on its navigator
+    ''' (db/138's among them) and shows the PAN-wise list; N and P page through the clients.</summary>
+    <Fact>
+    Public Sub AddressChangeOpensAndPagesThroughTheClients()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+        Dim part = Function(o As Object, name As String) o.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(o)
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As WindowsApplication1.frmAddressChangeMaster = Nothing
+        Try
+            Dim shown = LoginTests.Answering(Sub()
+                                                 menu.Show()
+                                                 CType(part(menu, "mnuAddressMast"), DevExpress.XtraBars.BarItem).PerformClick()
+                                                 Application.DoEvents()
+                                                 screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmAddressChangeMaster)().SingleOrDefault()
+                                             End Sub)
+            Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
+            Assert.False(CType(part(menu, "mnuAddressMast"), DevExpress.XtraBars.BarItem).Enabled)
+            Assert.True(CType(part(screen, "pnlPANWiseModify"), Control).Visible)
+            Dim navigator = CType(part(screen, "DnFillDisplay"), DevExpress.XtraEditors.DataNavigator)
+            Dim clients = CType(navigator.DataSource, DataTable)
+            Dim row = clients.Rows.Cast(Of DataRow)().ToList().FindIndex(Function(r) r(0).ToString() = "AC1381")
+            Assert.True(row >= 0)
+            Assert.Equal("AC1382", clients.Rows(row + 1)(0).ToString())
+            Dim press = Sub(key As Keys) screen.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(screen, {New KeyEventArgs(key)})
+            navigator.Position = row
+            LoginTests.Answering(Sub() press(Keys.N))
+            Assert.Equal(row + 1, navigator.Position)
+            LoginTests.Answering(Sub() press(Keys.P))
+            Assert.Equal(row, navigator.Position)
+        Finally
+            LoginTests.Answering(Sub()
+                                     If screen IsNot Nothing Then screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
+End Class
