@@ -8,3 +8,6 @@ INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, d
 INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cfirstname, clastname, cpannumber) VALUES
 (1381, 'KAVITA', 'DESHPANDE', 'ABCPD1381K'), (1382, 'ANIL', 'JOSHI', 'ABCPJ1382L');
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber) VALUES (1381, 'HO', ''), (1382, 'HO', '');
+-- The role Nominee Details Modification checks (Checkrole), on its menu row; the seeded user holds it through DBA.
+INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, nmenuindex, croletype) VALUES
+(1381, 'NOMINEEDETAILUPDATION', 'Nominee Details Updation', 217, 'EDIT');

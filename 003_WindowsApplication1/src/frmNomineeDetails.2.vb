@@ -8,12 +8,11 @@ Partial Public Class frmNomineeDetails
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Holds the toolbar helper; nothing in this file assigns it, so it must be set before Load
-    ''' runs or LD_ToolBar below throws.
+    ''' Holds the toolbar helper that Load builds the toolbar with.
     ''' </summary>
-    Dim LDToolBar As LDToolBar
-    Dim LDcommonFunctions As LDcommonFunctions
-    Dim dtpanverify As DataTable
+    Dim LDToolBar As New LDToolBar
+    Dim LDcommonFunctions As New LDcommonFunctions
+    Dim dtpanverify As New DataTable
     ''' <summary>
     ''' Starts False; FormClosing cancels every close until this is set True.
     ''' </summary>
@@ -121,9 +120,7 @@ Partial Public Class frmNomineeDetails
             Next
             cmdTransmit.Enabled = False
             WaitForm.Instance.TurnOFF = False
-            ' dtpanverify must be filled before Load. If it is Nothing, the error is caught below
-            ' and the PAN group visibility and the final refresh are skipped. An empty table loads
-            ' no client.
+            ' An empty dtpanverify loads no client.
             If dtpanverify.Rows.Count > 0 Then
                 ' The flag is compared as text, case-insensitively. When it is "True", no client
                 ' is loaded automatically and the PAN selection group is shown instead.

@@ -162,4 +162,14 @@ Partial Public Class frmMenu
         ofrm.Show()
     End Sub
 
+    Private Sub mnuNomineeDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNomineeDetails.ItemClick
+        Dim pnAction As String = "NOMINEEDETAILUPDATION"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+        frmNomineeDetails.MdiParent = Me
+        frmNomineeDetails.Show()
+        mnuNomineeDetails.Enabled = False
+    End Sub
 End Class

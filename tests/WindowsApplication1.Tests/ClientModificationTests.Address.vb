@@ -44,4 +44,37 @@ Partial Public Class ClientModificationTests
                                  End Sub)
         End Try
     End Sub
+
+    ''' <summary>Nominee Details opens frmNomineeDetails once its role is checked (db/138 names it; the seeded user
+    ''' holds it through DBA); its Load builds the toolbar of its rights and keeps the client code locked.</summary>
+    <Fact>
+    Public Sub NomineeDetailsOpensWithItsToolbar()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+        Dim part = Function(o As Object, name As String) o.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(o)
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As WindowsApplication1.frmNomineeDetails = Nothing
+        Try
+            Dim shown = LoginTests.Answering(Sub()
+                                                 menu.Show()
+                                                 CType(part(menu, "mnuNomineeDetails"), DevExpress.XtraBars.BarItem).PerformClick()
+                                                 Application.DoEvents()
+                                                 screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmNomineeDetails)().SingleOrDefault()
+                                             End Sub)
+            Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
+            Assert.Empty(shown)
+            Assert.False(CType(part(menu, "mnuNomineeDetails"), DevExpress.XtraBars.BarItem).Enabled)
+            Dim bar = CType(part(screen, "brMainMenu"), DevExpress.XtraBars.BarManager)
+            Assert.Equal({"Customized", "View", "Add", "Delete", "Edit", "Renew"}, bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Select(Function(i) CStr(i.Tag)).Where(Function(t) t <> "").ToArray())
+            Assert.False(CType(part(screen, "ctxtclientcode"), Control).Enabled)
+        Finally
+            LoginTests.Answering(Sub()
+                                     If screen IsNot Nothing Then screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
 End Class
