@@ -57,13 +57,14 @@ Partial Public Class frmAddressChangeMaster
     Private intmainidentry As Integer
     Private tblfilldisplay As DataTable
 
-    ' Shows the client of this code from the navigator's list: its code and name.
-    Private Sub SearchDetailsOnId(ByVal pcClientCode As String)
-        mcclientid = pcClientCode
+    ' Shows the client of this common client number from the navigator's list (the quick search's pick, the list's
+    ' first row or the client shown before a cancel): its code and name.
+    Private Sub SearchDetailsOnId(ByVal pcClientId As String)
+        mcclientid = pcClientId
         For Each row As DataRow In tblfilldisplay.Rows
-            If row(0).ToString() = pcClientCode Then
-                ctxtclientcode.Text = pcClientCode
-                ctxtClientName.Text = row(1).ToString()
+            If row(0).ToString() = pcClientId Then
+                ctxtclientcode.Text = row(1).ToString()
+                ctxtClientName.Text = row(2).ToString()
             End If
         Next
     End Sub
@@ -94,7 +95,7 @@ Friend Class AddressChangeSettings
     Friend ReadOnly messagelosechanges As String = ""
     Friend ReadOnly mcsettings As String() = Enumerable.Repeat("", 21).ToArray()
     Friend ReadOnly mcclientmst_table As String = "tblclmast"
-    Friend ReadOnly fldclientid As String = "cclientcode"
+    Friend ReadOnly fldclientid As String = "ncommonclientnumber"
     Friend ReadOnly intone As String = "01"
     Friend ReadOnly mcallledgerino As String = ""
     Friend ReadOnly mccompanynumber As String = ""
@@ -108,9 +109,9 @@ Friend Class AddressChangeSettings
         CatchOperations(ex, frm)
     End Sub
 
-    ' The navigator's list: the codes and names of the table's clients, by code.
+    ' The navigator's list: the table's clients by their key (the common client number), with code and name, by code.
     Friend Function getfilldnanddisplay(ByVal pcTable As String, ByVal pnOption As Integer, ByVal pcKey As String) As String
-        Return "select " & pcKey & ", cclientname from zensatro." & pcTable & " order by " & pcKey
+        Return "select " & pcKey & ", cclientcode, cclientname from zensatro." & pcTable & " order by cclientcode"
     End Function
 
     Friend Function dataretrieve(ByVal pcSql As String, ByVal pcKey As String) As DataTable

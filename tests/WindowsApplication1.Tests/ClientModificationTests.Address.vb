@@ -5,15 +5,17 @@ Imports Xunit
 Partial Public Class ClientModificationTests
 
     ''' <summary>Its menu item opens the screen, whose Load lists the clients of the client master on its navigator
-    ''' (db/138's among them) and shows the PAN-wise list; N and P page through the clients.</summary>
+    ''' (db/138's among them) and shows the PAN-wise list; N and P page through the clients, and F10's quick search
+    ''' finds a client by its code and shows it.</summary>
     <Fact>
-    Public Sub AddressChangeOpensAndPagesThroughTheClients()
+    Public Sub AddressChangeOpensPagesAndFindsAClient()
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
             Assert.True(ok)
         End Using
-        Dim part = Function(o As Object, name As String) o.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(o)
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim part = Function(o As Object, name As String) o.GetType().GetProperty(name, flags).GetValue(o)
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As WindowsApplication1.frmAddressChangeMaster = Nothing
         Try
@@ -28,14 +30,36 @@ Partial Public Class ClientModificationTests
             Assert.True(CType(part(screen, "pnlPANWiseModify"), Control).Visible)
             Dim navigator = CType(part(screen, "DnFillDisplay"), DevExpress.XtraEditors.DataNavigator)
             Dim clients = CType(navigator.DataSource, DataTable)
-            Dim row = clients.Rows.Cast(Of DataRow)().ToList().FindIndex(Function(r) r(0).ToString() = "AC1381")
+            Dim row = clients.Rows.Cast(Of DataRow)().ToList().FindIndex(Function(r) r(1).ToString() = "AC1381")
             Assert.True(row >= 0)
-            Assert.Equal("AC1382", clients.Rows(row + 1)(0).ToString())
-            Dim press = Sub(key As Keys) screen.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(screen, {New KeyEventArgs(key)})
-            navigator.Position = row
+            Assert.Equal("AC1382", clients.Rows(row + 1)(1).ToString())
+            Dim press = Sub(key As Keys) screen.GetType().GetMethod("OnKeyDown", flags).Invoke(screen, {New KeyEventArgs(key)})
+            navigator.Position = row + 1
+            LoginTests.Answering(Sub() press(Keys.P))
+            Assert.Equal(row, navigator.Position)
             LoginTests.Answering(Sub() press(Keys.N))
             Assert.Equal(row + 1, navigator.Position)
-            LoginTests.Answering(Sub() press(Keys.P))
+
+            ' F10: the quick search lists the clients whose code holds the text typed, and the pick is shown.
+            Dim picker As New Timer With {.Interval = 1}
+            AddHandler picker.Tick, Sub()
+                                        Dim search = Application.OpenForms.OfType(Of WindowsApplication1.frmQuickSearch)().FirstOrDefault()
+                                        If search Is Nothing OrElse Not search.Visible Then Return
+                                        picker.Stop()
+                                        CType(part(search, "ctxtSearch"), Control).Text = "AC1381"
+                                        Dim grid = CType(part(search, "grdClients"), DataGridView)
+                                        grid.CurrentCell = grid.Rows(0).Cells(0)
+                                        search.GetType().GetMethod("PickClient", flags).Invoke(search, Nothing)
+                                    End Sub
+            picker.Start()
+            Dim found As List(Of String)
+            Try
+                found = LoginTests.Answering(Sub() press(Keys.F10))
+            Finally
+                picker.Stop()
+            End Try
+            Assert.True("AC1381" = CType(part(screen, "ctxtclientcode"), Control).Text, String.Join(" | ", found))
+            Assert.Equal("KAVITA DESHPANDE", CType(part(screen, "ctxtClientName"), Control).Text)
             Assert.Equal(row, navigator.Position)
         Finally
             LoginTests.Answering(Sub()
@@ -65,7 +89,7 @@ Partial Public Class ClientModificationTests
                                                  screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmNomineeDetails)().SingleOrDefault()
                                              End Sub)
             Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
-            Assert.Empty(shown)
+            Assert.True(shown.Count = 0, String.Join(" | ", shown))
             Assert.False(CType(part(menu, "mnuNomineeDetails"), DevExpress.XtraBars.BarItem).Enabled)
             Dim bar = CType(part(screen, "brMainMenu"), DevExpress.XtraBars.BarManager)
             Assert.Equal({"Customized", "View", "Add", "Delete", "Edit", "Renew"}, bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Select(Function(i) CStr(i.Tag)).Where(Function(t) t <> "").ToArray())
