@@ -11,3 +11,9 @@ INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumb
 -- The role Nominee Details Modification checks (Checkrole), on its menu row; the seeded user holds it through DBA.
 INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, nmenuindex, croletype) VALUES
 (1381, 'NOMINEEDETAILUPDATION', 'Nominee Details Updation', 217, 'EDIT');
+-- The first client's CDSL and NSDL tab fields as the client master's save keeps them (sp_saveclientmastertab).
+INSERT INTO zensatro.tblclmasttabfields (cclientcode, ctab, cfield, cvalue) VALUES
+('AC1381', 'UsrCDSLDetails', 'ctxtcdslcorraddress1', '12 LAKE VIEW ROAD'),
+('AC1381', 'UsrCDSLDetails', 'ctxtcdslcorrcity', 'PUNE'),
+('AC1381', 'UsrCDSLDetails', 'ctxtcdslcorrpincode', '411001'),
+('AC1381', 'UsrNSDLDetails', 'ctxtnsdladdress1', '12 LAKE VIEW ROAD');

@@ -58,7 +58,9 @@ Partial Public Class frmAddressChangeMaster
     Private tblfilldisplay As DataTable
 
     ' Shows the client of this common client number from the navigator's list (the quick search's pick, the list's
-    ' first row or the client shown before a cancel): its code and name.
+    ' first row or the client shown before a cancel): its code and name, and its CDSL and NSDL addresses and contacts
+    ' as the client master keeps its CDSL and NSDL tabs' fields (sp_clientmastertabs), by the names this screen's
+    ' fields share with those tabs'.
     Private Sub SearchDetailsOnId(ByVal pcClientId As String)
         mcclientid = pcClientId
         For Each row As DataRow In tblfilldisplay.Rows
@@ -66,6 +68,13 @@ Partial Public Class frmAddressChangeMaster
                 ctxtclientcode.Text = row(1).ToString()
                 ctxtClientName.Text = row(2).ToString()
             End If
+        Next
+        Dim loFields As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & ctxtclientcode.Text.Trim(), "ocurtabs¥O¥R¥"}
+        Dim ldtFields = TryCast(LD_ExecProcedure("ZENSATRO.sp_clientmastertabs", loFields, gcUserId, gcUserPass, gcDataString(0), 3), DataTable)
+        If ldtFields Is Nothing Then Exit Sub
+        For Each ldrField As DataRow In ldtFields.Select("ctab = 'UsrCDSLDetails' or ctab = 'UsrNSDLDetails'")
+            Dim loField = TryCast(Controls.Find(ldrField("cfield").ToString(), True).FirstOrDefault(), DevExpress.XtraEditors.TextEdit)
+            If loField IsNot Nothing AndAlso Not TypeOf loField Is DevExpress.XtraEditors.DateEdit Then loField.EditValue = ldrField("cvalue").ToString()
         Next
     End Sub
 
