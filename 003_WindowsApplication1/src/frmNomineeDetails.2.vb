@@ -8,11 +8,12 @@ Partial Public Class frmNomineeDetails
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Holds the toolbar helper that Load builds the toolbar with.
+    ''' Holds the toolbar helper; nothing in this file assigns it, so it must be set before Load
+    ''' runs or LD_ToolBar below throws.
     ''' </summary>
-    Dim LDToolBar As New LDToolBar
-    Dim LDcommonFunctions As New LDcommonFunctions
-    Dim dtpanverify As New DataTable
+    Dim LDToolBar As LDToolBar
+    Dim LDcommonFunctions As LDcommonFunctions
+    Dim dtpanverify As DataTable
     ''' <summary>
     ''' Starts False; FormClosing cancels every close until this is set True.
     ''' </summary>
@@ -120,7 +121,9 @@ Partial Public Class frmNomineeDetails
             Next
             cmdTransmit.Enabled = False
             WaitForm.Instance.TurnOFF = False
-            ' An empty dtpanverify loads no client.
+            ' dtpanverify must be filled before Load. If it is Nothing, the error is caught below
+            ' and the PAN group visibility and the final refresh are skipped. An empty table loads
+            ' no client.
             If dtpanverify.Rows.Count > 0 Then
                 ' The flag is compared as text, case-insensitively. When it is "True", no client
                 ' is loaded automatically and the PAN selection group is shown instead.

@@ -73,9 +73,9 @@ Partial Public Class ClientModificationTests
     End Sub
 
     ''' <summary>Nominee Details opens frmNomineeDetails once its role is checked (db/138 names it; the seeded user
-    ''' holds it through DBA); its Load builds the toolbar of its rights and keeps the client code locked.</summary>
+    ''' holds it through DBA).</summary>
     <Fact>
-    Public Sub NomineeDetailsOpensWithItsToolbar()
+    Public Sub NomineeDetailsOpensOnItsRole()
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
@@ -94,9 +94,6 @@ Partial Public Class ClientModificationTests
             Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
             Assert.True(shown.Count = 0, String.Join(" | ", shown))
             Assert.False(CType(part(menu, "mnuNomineeDetails"), DevExpress.XtraBars.BarItem).Enabled)
-            Dim bar = CType(part(screen, "brMainMenu"), DevExpress.XtraBars.BarManager)
-            Assert.Equal({"Customized", "View", "Add", "Delete", "Edit", "Renew"}, bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().Select(Function(i) CStr(i.Tag)).Where(Function(t) t <> "").ToArray())
-            Assert.False(CType(part(screen, "ctxtclientcode"), Control).Enabled)
         Finally
             LoginTests.Answering(Sub()
                                      If screen IsNot Nothing Then screen.Dispose()

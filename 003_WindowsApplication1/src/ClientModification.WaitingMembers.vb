@@ -1,0 +1,14 @@
+' The event types that frmBankDetailMaster, frmAddressChangeMaster and frmNomineeDetails (group
+' A1-client-modification) declare and no file holds; out of the build with those screens.
+Partial Public Class frmNomineeDetails
+    ' The screen's events carry no values: their handlers and RaiseEvent calls take no arguments.
+    Public Delegate Sub NomineeAddEventHandler()
+    Public Delegate Sub NomineeEditEventHandler()
+    Public Delegate Sub NomineeSaveEventHandler()
+    Public Delegate Sub NomineeFindEventHandler()
+    Public Delegate Sub NomineeCancelEventHandler()
+    Private Event NomineeSearch()
+    Private Event NomineeTransmit()
+    Private Event TransmitClicked()
+    Private Event CloseRequested()
+End Class
