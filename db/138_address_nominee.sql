@@ -5,8 +5,10 @@ INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, d
     cclientstatus) VALUES
 (1381, 'AC1381', 'KAVITA DESHPANDE', current_date, 1, 'T'),
 (1382, 'AC1382', 'ANIL JOSHI', current_date, 1, 'T');
-INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cfirstname, clastname, cpannumber) VALUES
-(1381, 'KAVITA', 'DESHPANDE', 'ABCPD1381K'), (1382, 'ANIL', 'JOSHI', 'ABCPJ1382L');
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cfirstname, clastname, cpannumber, cmobilenumber, cemailid) VALUES
+(1381, 'KAVITA', 'DESHPANDE', 'ABCPD1381K', '9800001381', 'kavita.d@localhost'),
+(1382, 'ANIL', 'JOSHI', 'ABCPJ1382L', '9800001382', 'anil.j@localhost');
+INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber, cbranchcode, cclientboid) VALUES (1381, 'HO', '1201090000001381');
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber) VALUES (1381, 'HO', ''), (1382, 'HO', '');
 -- The role Nominee Details Modification checks (Checkrole), on its menu row; the seeded user holds it through DBA.
 INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, nmenuindex, croletype) VALUES

@@ -58,17 +58,23 @@ Partial Public Class frmAddressChangeMaster
     Private tblfilldisplay As DataTable
 
     ' Shows the client of this common client number from the navigator's list (the quick search's pick, the list's
-    ' first row or the client shown before a cancel): its code and name, and its CDSL and NSDL addresses and contacts
-    ' as the client master keeps its CDSL and NSDL tabs' fields (sp_clientmastertabs), by the names this screen's
-    ' fields share with those tabs'.
+    ' first row or the client shown before a cancel) as the client master keeps it: its code, name, mobile number,
+    ' e-mail and CDSL BO id (sp_clientmasterrecord), and its CDSL and NSDL addresses and contacts from the client
+    ' master's CDSL and NSDL tabs' fields (sp_clientmastertabs), by the names this screen's fields share with those tabs'.
     Private Sub SearchDetailsOnId(ByVal pcClientId As String)
         mcclientid = pcClientId
         For Each row As DataRow In tblfilldisplay.Rows
-            If row(0).ToString() = pcClientId Then
-                ctxtclientcode.Text = row(1).ToString()
-                ctxtClientName.Text = row(2).ToString()
-            End If
+            If row(0).ToString() = pcClientId Then ctxtclientcode.Text = row(1).ToString()
         Next
+        Dim loRecord As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & ctxtclientcode.Text.Trim(), "ocurclient¥O¥R¥"}
+        Dim ldtClient = TryCast(LD_ExecProcedure("ZENSATRO.sp_clientmasterrecord", loRecord, gcUserId, gcUserPass, gcDataString(0), 3), DataTable)
+        If ldtClient Is Nothing OrElse ldtClient.Rows.Count = 0 Then Exit Sub
+        With ldtClient.Rows(0)
+            ctxtClientName.Text = .Item("cclientname").ToString()
+            ctxtGenMobileNo.Text = .Item("cmobilenumber").ToString()
+            ctxtGencorreemail.Text = .Item("cemailid").ToString()
+            ctxtCdslBoId.Text = .Item("cclientboid").ToString()
+        End With
         Dim loFields As New ArrayList From {"oresult¥O¥C¥", "icclientcode¥I¥C¥" & ctxtclientcode.Text.Trim(), "ocurtabs¥O¥R¥"}
         Dim ldtFields = TryCast(LD_ExecProcedure("ZENSATRO.sp_clientmastertabs", loFields, gcUserId, gcUserPass, gcDataString(0), 3), DataTable)
         If ldtFields Is Nothing Then Exit Sub

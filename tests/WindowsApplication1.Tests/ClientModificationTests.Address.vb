@@ -6,7 +6,7 @@ Partial Public Class ClientModificationTests
 
     ''' <summary>Its menu item opens the screen, whose Load lists the clients of the client master on its navigator
     ''' (db/138's among them) and shows the PAN-wise list; N and P page through the clients, and F10's quick search
-    ''' finds a client by its code and shows it with the CDSL and NSDL addresses the client master keeps for it.</summary>
+    ''' finds a client by its code and shows it as the client master keeps it, with its CDSL and NSDL addresses.</summary>
     <Fact>
     Public Sub AddressChangeOpensPagesAndFindsAClient()
         Using login As New WindowsApplication1.frmLogin()
@@ -60,6 +60,8 @@ Partial Public Class ClientModificationTests
             End Try
             Assert.True("AC1381" = CType(part(screen, "ctxtclientcode"), Control).Text, String.Join(" | ", found))
             Assert.Equal("KAVITA DESHPANDE", CType(part(screen, "ctxtClientName"), Control).Text)
+            Assert.Equal("kavita.d@localhost", CType(part(screen, "ctxtGencorreemail"), Control).Text)
+            Assert.Equal("1201090000001381", CType(part(screen, "ctxtCdslBoId"), Control).Text)
             Assert.Equal("12 LAKE VIEW ROAD", CType(part(screen, "ctxtcdslcorraddress1"), Control).Text)
             Assert.Equal("411001", CType(part(screen, "ctxtcdslcorrpincode"), Control).Text)
             Assert.Equal("12 LAKE VIEW ROAD", CType(part(screen, "ctxtnsdladdress1"), Control).Text)
