@@ -1,0 +1,106 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' Client Address Modification (frmAddressChangeMaster) as frmMenu opens it for the seeded user after the HO login.
+Partial Public Class ClientModificationTests
+
+    ''' <summary>Its menu item opens the screen, whose Load lists the clients of the client master on its navigator
+    ''' (db/138's among them) and shows the PAN-wise list; N and P page through the clients, and F10's quick search
+    ''' finds a client by its code and shows it as the client master keeps it, with its CDSL and NSDL addresses.</summary>
+    <Fact>
+    Public Sub AddressChangeOpensPagesAndFindsAClient()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim part = Function(o As Object, name As String) o.GetType().GetProperty(name, flags).GetValue(o)
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As WindowsApplication1.frmAddressChangeMaster = Nothing
+        Try
+            Dim shown = LoginTests.Answering(Sub()
+                                                 menu.Show()
+                                                 CType(part(menu, "mnuAddressMast"), DevExpress.XtraBars.BarItem).PerformClick()
+                                                 Application.DoEvents()
+                                                 screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmAddressChangeMaster)().SingleOrDefault()
+                                             End Sub)
+            Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
+            Assert.False(CType(part(menu, "mnuAddressMast"), DevExpress.XtraBars.BarItem).Enabled)
+            Assert.True(CType(part(screen, "pnlPANWiseModify"), Control).Visible)
+            Dim navigator = CType(part(screen, "DnFillDisplay"), DevExpress.XtraEditors.DataNavigator)
+            Dim clients = CType(navigator.DataSource, DataTable)
+            Dim row = clients.Rows.Cast(Of DataRow)().ToList().FindIndex(Function(r) r(1).ToString() = "AC1381")
+            Assert.True(row >= 0)
+            Assert.Equal("AC1382", clients.Rows(row + 1)(1).ToString())
+            Dim press = Sub(key As Keys) screen.GetType().GetMethod("OnKeyDown", flags).Invoke(screen, {New KeyEventArgs(key)})
+            navigator.Position = row + 1
+            LoginTests.Answering(Sub() press(Keys.P))
+            Assert.Equal(row, navigator.Position)
+            LoginTests.Answering(Sub() press(Keys.N))
+            Assert.Equal(row + 1, navigator.Position)
+
+            ' F10: the quick search lists the clients whose code holds the text typed, and the pick is shown.
+            Dim picker As New Timer With {.Interval = 1}
+            AddHandler picker.Tick, Sub()
+                                        Dim search = Application.OpenForms.OfType(Of WindowsApplication1.frmQuickSearch)().FirstOrDefault()
+                                        If search Is Nothing OrElse Not search.Visible Then Return
+                                        picker.Stop()
+                                        CType(part(search, "ctxtSearch"), Control).Text = "AC1381"
+                                        Dim grid = CType(part(search, "grdClients"), DataGridView)
+                                        grid.CurrentCell = grid.Rows(0).Cells(0)
+                                        search.GetType().GetMethod("PickClient", flags).Invoke(search, Nothing)
+                                    End Sub
+            picker.Start()
+            Dim found As List(Of String)
+            Try
+                found = LoginTests.Answering(Sub() press(Keys.F10))
+            Finally
+                picker.Stop()
+            End Try
+            Assert.True("AC1381" = CType(part(screen, "ctxtclientcode"), Control).Text, String.Join(" | ", found))
+            Assert.Equal("KAVITA DESHPANDE", CType(part(screen, "ctxtClientName"), Control).Text)
+            Assert.Equal("kavita.d@localhost", CType(part(screen, "ctxtGencorreemail"), Control).Text)
+            Assert.Equal("1201090000001381", CType(part(screen, "ctxtCdslBoId"), Control).Text)
+            Assert.Equal("12 LAKE VIEW ROAD", CType(part(screen, "ctxtcdslcorraddress1"), Control).Text)
+            Assert.Equal("411001", CType(part(screen, "ctxtcdslcorrpincode"), Control).Text)
+            Assert.Equal("12 LAKE VIEW ROAD", CType(part(screen, "ctxtnsdladdress1"), Control).Text)
+            Assert.Equal(row, navigator.Position)
+        Finally
+            LoginTests.Answering(Sub()
+                                     If screen IsNot Nothing Then screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
+
+    ''' <summary>Nominee Details opens frmNomineeDetails once its role is checked (db/138 names it; the seeded user
+    ''' holds it through DBA).</summary>
+    <Fact>
+    Public Sub NomineeDetailsOpensOnItsRole()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+        Dim part = Function(o As Object, name As String) o.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(o)
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As WindowsApplication1.frmNomineeDetails = Nothing
+        Try
+            Dim shown = LoginTests.Answering(Sub()
+                                                 menu.Show()
+                                                 CType(part(menu, "mnuNomineeDetails"), DevExpress.XtraBars.BarItem).PerformClick()
+                                                 Application.DoEvents()
+                                                 screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmNomineeDetails)().SingleOrDefault()
+                                             End Sub)
+            Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
+            Assert.True(shown.Count = 0, String.Join(" | ", shown))
+            Assert.False(CType(part(menu, "mnuNomineeDetails"), DevExpress.XtraBars.BarItem).Enabled)
+        Finally
+            LoginTests.Answering(Sub()
+                                     If screen IsNot Nothing Then screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
+End Class
