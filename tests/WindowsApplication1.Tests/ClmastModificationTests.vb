@@ -64,4 +64,52 @@ Partial Public Class ClmastModificationTests
             Close(screen)
         End Try
     End Sub
+
+    Private Shared Function RequestStatus(tran As Integer) As String
+        Return CStr(OtherMastersTests.Rows("select cstatusflag from tblclupdaterequest where ntrannumber = " & tran).Rows(0)(0))
+    End Function
+
+    ''' <summary>
+    ''' At H.O. Browse finds a client's contact change request (13001, verified at its branch), Edit opens it and Save
+    ''' with "Verified At H.O." verifies it; after Edit again, "Update In LD" updates it and the client master holds the
+    ''' request's mobile number. With no option Save asks for one (the screen's own message); a punched request (13002)
+    ''' is rejected with its remark.
+    ''' </summary>
+    <Fact>
+    Public Sub HeadOfficeVerifiesUpdatesAndRejectsAClientsRequests()
+        Dim opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification")
+        Try
+            Dim screen = opened.Screen
+            Dim lookup = Function(name As String) CType(OtherMastersTests.Member(screen, name), DevExpress.XtraEditors.LookUpEdit)
+            Assert.Equal({"Browse : Client Details Modification HOBR"}, OtherMastersTests.Click(screen, "Browse", pick:="13001"))
+            Assert.Equal("MODIFICATION CLIENT", CStr(OtherMastersTests.Member(screen, "ctxtClientName").Text))
+            Assert.True(CType(OtherMastersTests.Member(screen, "chkContactDetails"), DevExpress.XtraEditors.CheckEdit).Checked)
+            Assert.Empty(OtherMastersTests.Click(screen, "Edit"))
+            lookup("leoption").EditValue = ""
+            Assert.Equal({"Please select Option"}, OtherMastersTests.Click(screen, "Save"))
+            lookup("leoption").EditValue = "Verified At H.O."
+            Assert.Equal({" Do You Want To Save ?   ", "Request 13001 verified at H.O."}, OtherMastersTests.Click(screen, "Save"))
+            Assert.Equal("V", RequestStatus(13001))
+            OtherMastersTests.Click(screen, "Edit")
+            lookup("leoption").EditValue = "Update In LD"
+            Assert.Contains("Request 13001 updated", OtherMastersTests.Click(screen, "Save"))
+            Assert.Equal("T", RequestStatus(13001))
+            Assert.Equal("9000013111", CStr(OtherMastersTests.Rows("select cmobilenumber from tblcldetails where ncommonclientnumber = 13001").Rows(0)(0)))
+
+            OtherMastersTests.Click(screen, "Browse", pick:="13002")
+            OtherMastersTests.Click(screen, "Edit")
+            lookup("leoption").EditValue = "Rejection At H.O."
+            OtherMastersTests.Type(screen, "ctxtRejectionRemark", "Signature differs")
+            Assert.Contains("Request 13002 rejected", OtherMastersTests.Click(screen, "Save"))
+            Assert.Equal("R", RequestStatus(13002))
+            Assert.Equal("Signature differs", CStr(OtherMastersTests.Rows("select crejectremark from tblclupdaterequest where ntrannumber = 13002").Rows(0)(0)))
+        Finally
+            ' Clear forgets the client (the screen keeps it in shared fields).
+            OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "clear").PerformClick())
+            OtherMastersTests.Leave(opened)
+            PcrExecute("update tblclupdaterequest set cstatusflag = case ntrannumber when 13001 then 'B' else 'A' end, crejectremark = null where ntrannumber in (13001, 13002)")
+            PcrExecute("update tblclupdate set cstatusflag = case ntrannumber when 13001 then 'B' else 'A' end where ntrannumber in (13001, 13002)")
+            PcrExecute("update tblcldetails set cmobilenumber = '9000013001' where ncommonclientnumber = 13001")
+        End Try
+    End Sub
 End Class
