@@ -26,6 +26,8 @@ INSERT INTO ldbo.tblldrelationshiplookup (crelationshipdesc) VALUES ('Self'), ('
 -- X discarded), and the client's proposed details (tblcladdressupdated, tblcldetailsupdated); each save keeps the
 -- changed fields of its changes file (tblpcrchangedetails, one entry a save, which frmPcrChangesDetails shows).
 ALTER TABLE zensatro.tblparameter ADD COLUMN IF NOT EXISTS cdefaultdummy varchar(4000);
+ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cmobilefamily varchar(4000),
+    ADD COLUMN IF NOT EXISTS cemailfamily varchar(4000);
 ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS cassigneddummyrecord varchar(4000),
     ADD COLUMN IF NOT EXISTS cmothersmaidenname varchar(4000);
 ALTER TABLE zensatro.tblclupdate ADD COLUMN IF NOT EXISTS dtrandate date, ADD COLUMN IF NOT EXISTS nserialno numeric,
@@ -83,6 +85,12 @@ INSERT INTO zensatro.tblpcrchangefields (cfieldname, ccolumn) VALUES ('Mobile Nu
     ('Corr State', 'ccorrosstate'), ('Corr Country', 'ccorroscountry'), ('Corr Pin', 'ccorrospin'),
     ('Perm Address 1', 'cpermaddress1'), ('Perm Address 2', 'cpermaddress2'), ('Perm Address 3', 'cpermaddress3'),
     ('Perm City', 'cpermcity'), ('Perm State', 'cpermstate'), ('Perm Country', 'cpermcountry'), ('Perm Pin', 'cpermpin');
+
+-- The database's output directory (Oracle's directory object CMOUTPUT), which the screen names to the procedure: the
+-- import folder where its files arrive by FTP.
+CREATE VIEW zensatro.dba_directories AS
+  SELECT 'CMOUTPUT'::varchar AS directory_name, 'SYS'::varchar AS owner, value::varchar AS directory_path
+  FROM public.v$parameter WHERE name = 'utl_file_dir';
 
 CREATE SCHEMA pk_profilemodification;
 GRANT USAGE ON SCHEMA pk_profilemodification TO dba;
@@ -155,7 +163,8 @@ BEGIN
   IF coalesce(imchangesfile, '') <> '' THEN
     entry := (SELECT coalesce(max(nentrycount), 0) + 1 FROM zensatro.tblpcrchangedetails WHERE ntrannumber = tran);
     FOR r IN SELECT string_to_array(array_to_string(l, ','), '|')
-             FROM zensatro.read_import_file((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), imchangesfile) AS l LOOP
+             FROM zensatro.read_import_file((SELECT directory_path FROM zensatro.dba_directories
+                                             WHERE directory_name = upper(coalesce(nullif(icfiledir, ''), 'CMOUTPUT'))), imchangesfile) AS l LOOP
       CONTINUE WHEN coalesce(r[2], '') = '';
       INSERT INTO zensatro.tblpcrchangedetails (ntrannumber, ncommonclientnumber, nentrycount, crequesttype, cfieldname,
           coldvalue, cnewvalue, nrequestno, cusername)
@@ -261,6 +270,11 @@ LANGUAGE sql IMMUTABLE AS $$ SELECT CASE expr WHEN s1 THEN r1 WHEN s2 THEN r2 WH
     WHEN s11 THEN r11 WHEN s12 THEN r12 WHEN s13 THEN r13 WHEN s14 THEN r14 WHEN s15 THEN r15 WHEN s16 THEN r16
     WHEN s17 THEN r17 WHEN s18 THEN r18 WHEN s19 THEN r19 WHEN s20 THEN r20 WHEN s21 THEN r21 WHEN s22 THEN r22
     WHEN s23 THEN r23 END $$;
+
+-- Oracle's REPLACE of a number (its text) where a NULL replacement removes what is searched (LD_MobileCheck, as the
+-- contact details' mobile number is left: the number less all its first digit's places).
+CREATE FUNCTION zensatro.replace(n numeric, search text, replacement text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$ SELECT pg_catalog.replace(n::text, search, coalesce(replacement, '')) $$;
 
 -- The request types the screen's boxes stand for (its stock fields, CSTOCKFIELDS, are the ones a branch may ask for).
 ALTER TABLE zensatro.tblclrequestdesc ADD COLUMN IF NOT EXISTS cstockfields varchar(1);

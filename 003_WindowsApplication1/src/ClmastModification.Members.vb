@@ -38,3 +38,17 @@ Public Class usrDpDetails
         End Select
     End Sub
 End Class
+
+Partial Public Class WaitForm
+    ''' <summary>The step the modification screen's save is at (its files, "Generating File..."), as the window's text.</summary>
+    Public Sub UpdateStatus(ByVal pStatus As String)
+        Caption = pStatus
+    End Sub
+End Class
+
+Partial Public Class usrAddressDetails
+    ''' <summary>Makes the address tab's controls (its designer's InitializeComponent), which the screen fills and reads.</summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+End Class

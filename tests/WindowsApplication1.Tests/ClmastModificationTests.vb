@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
@@ -111,5 +112,37 @@ Partial Public Class ClmastModificationTests
             PcrExecute("update tblclupdate set cstatusflag = case ntrannumber when 13001 then 'B' else 'A' end where ntrannumber in (13001, 13002)")
             PcrExecute("update tblcldetails set cmobilenumber = '9000013001' where ncommonclientnumber = 13001")
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' At H.O. a punched contact request (13002) is punched again with a changed mobile number: Save writes the screen's
+    ''' files, sends them by FTP to the import folder and SP_PROFILEUPDATE keeps the change (old and new number) as the
+    ''' request's next entry and the new number as its proposed contact.
+    ''' </summary>
+    <Fact>
+    Public Sub HeadOfficePunchKeepsAChangedMobileNumberInTheRequest()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification")
+            Try
+                Dim screen = opened.Screen
+                OtherMastersTests.Click(screen, "Browse", pick:="13002")
+                Assert.Empty(OtherMastersTests.Click(screen, "Edit"))
+                CType(OtherMastersTests.Member(screen, "leoption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Punch"
+                Dim contact = screen.GetType().GetField("loUsrcontactDetails").GetValue(screen)
+                Dim mobile = CType(contact.GetType().GetProperty("ctxtMobile", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(contact), DevExpress.XtraEditors.TextEdit)
+                mobile.Text = "9000013333"
+                Assert.Empty(OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(mobile, {New System.ComponentModel.CancelEventArgs()})))
+                Assert.Equal({" Do You Want To Save ?   ", "Request 13002 saved for client CM13001"}, OtherMastersTests.Click(screen, "Save"))
+                Assert.Contains(ftp.Received, Function(f) f.StartsWith("ChangesDetails"))
+                Dim change = OtherMastersTests.Rows("select cfieldname, coldvalue, cnewvalue from tblpcrchangedetails where ntrannumber = 13002").Rows.Cast(Of DataRow)().Single(Function(r) CStr(r(0)) = "Mobile Number")
+                Assert.Equal({"9000013222", "9000013333"}, {CStr(change(1)), CStr(change(2))})
+                Assert.Equal("9000013333", CStr(OtherMastersTests.Rows("select cmobilenumber from tblcladdressupdated where ntrannumber = 13002").Rows(0)(0)))
+            Finally
+                OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "clear").PerformClick())
+                OtherMastersTests.Leave(opened)
+                PcrExecute("delete from tblpcrchangedetails where ntrannumber = 13002")
+                PcrExecute("update tblcladdressupdated set cmobilenumber = '9000013222' where ntrannumber = 13002")
+            End Try
+        End Using
     End Sub
 End Class
