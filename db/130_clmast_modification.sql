@@ -29,6 +29,7 @@ ALTER TABLE zensatro.tblparameter ADD COLUMN IF NOT EXISTS cdefaultdummy varchar
 ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cmobilefamily varchar(4000),
     ADD COLUMN IF NOT EXISTS cemailfamily varchar(4000);
 ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS cassigneddummyrecord varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccommonbranchcode varchar(4000),
     ADD COLUMN IF NOT EXISTS cmothersmaidenname varchar(4000);
 ALTER TABLE zensatro.tblclupdate ADD COLUMN IF NOT EXISTS dtrandate date, ADD COLUMN IF NOT EXISTS nserialno numeric,
     ADD COLUMN IF NOT EXISTS cusername varchar(4000);
@@ -281,10 +282,11 @@ ALTER TABLE zensatro.tblclrequestdesc ADD COLUMN IF NOT EXISTS cstockfields varc
 INSERT INTO zensatro.tblclrequestdesc (nrequestno, crequestdesc, cconfirm, cstockfields) VALUES
 (3, 'Address Details Request', 'N', 'Y'), (4, 'Contact Details Request', 'N', 'Y'), (26, 'Client Details Request', 'N', 'Y');
 
--- A client of the client master (its L&D firm F30, branch B30 of the back office) with a contact change request
--- (13001) that its branch verified, and one just punched (13002), for the screen's tests.
-INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, daccountopendon)
-VALUES (13001, 'CM13001', 'MODIFICATION CLIENT', 1, 'T', current_date);
+-- A client of the client master (its L&D firm F30, branch B30 of the back office, common branch HO) with a contact
+-- change request (13001) that its branch verified, and one just punched (13002), for the screen's tests.
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, daccountopendon,
+    ccommonbranchcode)
+VALUES (13001, 'CM13001', 'MODIFICATION CLIENT', 1, 'T', current_date, 'HO');
 INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cclientfirstname, cclientlastname, cpannumber, cmobilenumber,
     cemailaddress, ccorrosaddress1, ccorroscity)
 VALUES (13001, 'MODIFICATION', 'CLIENT', 'MODZZ1301K', '9000013001', 'client13001@example.com', '1 Old Road', 'MUMBAI');

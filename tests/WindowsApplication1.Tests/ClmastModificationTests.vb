@@ -145,4 +145,31 @@ Partial Public Class ClmastModificationTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>On a Branch login Edit, Browse and Save with "Verified At Branch" verify a punched request (13002) at
+    ''' the branch through the service's host.</summary>
+    <Fact>
+    Public Sub BranchVerifiesAPunchedRequestThroughTheService()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification", branch:=True)
+                Dim screen = opened.Screen
+                Assert.Empty(OtherMastersTests.Click(screen, "Edit"))
+                Assert.Equal({"Browse : Client Details Modification HOBR"}, OtherMastersTests.Click(screen, "Browse", pick:="13002"))
+                CType(OtherMastersTests.Member(screen, "leoption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Verified At Branch"
+                Assert.Equal({" Do You Want To Save ?   ", "Request 13002 verified at branch"}, OtherMastersTests.Click(screen, "Save"))
+                Assert.Equal("B", RequestStatus(13002))
+            Finally
+                PcrExecute("update tblclupdaterequest set cstatusflag = 'A' where ntrannumber = 13002")
+                PcrExecute("update tblclupdate set cstatusflag = 'A' where ntrannumber = 13002")
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then
+                    OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "Clear").PerformClick())
+                    OtherMastersTests.Leave(opened)
+                End If
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
 End Class
