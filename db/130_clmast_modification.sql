@@ -281,32 +281,3 @@ LANGUAGE sql IMMUTABLE AS $$ SELECT pg_catalog.replace(n::text, search, coalesce
 ALTER TABLE zensatro.tblclrequestdesc ADD COLUMN IF NOT EXISTS cstockfields varchar(1);
 INSERT INTO zensatro.tblclrequestdesc (nrequestno, crequestdesc, cconfirm, cstockfields) VALUES
 (3, 'Address Details Request', 'N', 'Y'), (4, 'Contact Details Request', 'N', 'Y'), (26, 'Client Details Request', 'N', 'Y');
-
--- A client of the client master (its L&D firm F30, branch B30 of the back office, common branch HO) with a contact
--- change request (13001) that its branch verified, and one just punched (13002), for the screen's tests.
-INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, daccountopendon,
-    ccommonbranchcode)
-VALUES (13001, 'CM13001', 'MODIFICATION CLIENT', 1, 'T', current_date, 'HO');
-INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cclientfirstname, cclientlastname, cpannumber, cmobilenumber,
-    cemailaddress, ccorrosaddress1, ccorroscity)
-VALUES (13001, 'MODIFICATION', 'CLIENT', 'MODZZ1301K', '9000013001', 'client13001@example.com', '1 Old Road', 'MUMBAI');
-INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cfirmnumber, cbranchcode, cowncode, cterminalid)
-VALUES (13001, 'F30', 'B30', 'LD13001', 'UCC13001');
-INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cuccclientcategory)
-VALUES (13001, 'F30', 'B30', 'Individual');
-INSERT INTO ldbo.branchho (firmnumber, branchcode, branchname) VALUES ('F30', 'B30', 'MODIFICATION BRANCH');
-INSERT INTO zensatro.tblclientinward (cclientcode, nserialno, cdoctype, cmodtype, cclientstatus)
-VALUES ('CM13001', 13001, 9, '4', 'I');
-INSERT INTO zensatro.tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber,
-    cbranchcode, cstatusflag, ccallconfirm, ccontactflag, dtrandate, nserialno, cusername)
-VALUES (13001, 13001, 'PCR013001', 'CM13001', 'CM13001', 'F30', 'B30', 'B', 'P', 'Y', current_date, 13001, 'CCMADMIN'),
-       (13002, 13001, 'PCR013002', 'CM13001', 'CM13001', 'F30', 'B30', 'A', 'P', 'Y', current_date, 13001, 'CCMADMIN');
-INSERT INTO zensatro.tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode,
-    cstatusflag, cusername)
-VALUES (13001, 13001, 4, 'F30', 'B30', 'B', 'CCMADMIN'), (13002, 13001, 4, 'F30', 'B30', 'A', 'CCMADMIN');
-INSERT INTO zensatro.tblcladdressupdated (ntrannumber, ncommonclientnumber, cfirmnumber, cmobilenumber, cemailaddress,
-    cmobilerelation, cemailrelation, cfamilyflag)
-VALUES (13001, 13001, 'F30', '9000013111', 'client13001@example.com', 'Self', 'Self', 'Y'),
-       (13002, 13001, 'F30', '9000013222', 'client13001@example.com', 'Self', 'Self', 'Y');
-INSERT INTO zensatro.tblcldetailsupdated (ntrannumber, ncommonclientnumber, cfirmnumber, neconfirmation, cpannumber)
-VALUES (13001, 13001, 'F30', 1, 'MODZZ1301K'), (13002, 13001, 'F30', 1, 'MODZZ1301K');

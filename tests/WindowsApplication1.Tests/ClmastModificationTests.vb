@@ -66,6 +66,28 @@ Partial Public Class ClmastModificationTests
         End Try
     End Sub
 
+    ''' <summary>A client of the client master (common client 13001, L&amp;D firm F30, branch B30, CCMADMIN's common branch HO)
+    ''' with a contact change request its branch verified (13001) and one just punched (13002), each with its proposed
+    ''' contact; the tests' own rows, taken away again by <see cref="DropClientRequests"/>.</summary>
+    Private Shared Sub SeedClientRequests()
+        For Each row In {"tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, ccommonbranchcode) values (13001, 'CM13001', 'MODIFICATION CLIENT', 1, 'T', 'HO')",
+                         "tblcldetails (ncommonclientnumber, cclientfirstname, cclientlastname, cpannumber, cmobilenumber, cemailaddress) values (13001, 'MODIFICATION', 'CLIENT', 'MODZZ1301K', '9000013001', 'client13001@example.com')",
+                         "tblldcldetails (ncommonclientnumber, cfirmnumber, cbranchcode, cowncode, cterminalid) values (13001, 'F30', 'B30', 'LD13001', 'UCC13001')",
+                         "tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cuccclientcategory) values (13001, 'F30', 'B30', 'Individual')",
+                         "tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, ccontactflag, dtrandate, nserialno) values (13001, 13001, 'PCR013001', 'CM13001', 'CM13001', 'F30', 'B30', 'B', 'Y', current_date, 13001), (13002, 13001, 'PCR013002', 'CM13001', 'CM13001', 'F30', 'B30', 'A', 'Y', current_date, 13001)",
+                         "tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag, cusername) values (13001, 13001, 4, 'F30', 'B30', 'B', 'CCMADMIN'), (13002, 13001, 4, 'F30', 'B30', 'A', 'CCMADMIN')",
+                         "tblcladdressupdated (ntrannumber, ncommonclientnumber, cfirmnumber, cmobilenumber, cemailaddress, cmobilerelation, cemailrelation, cfamilyflag) values (13001, 13001, 'F30', '9000013111', 'client13001@example.com', 'Self', 'Self', 'Y'), (13002, 13001, 'F30', '9000013222', 'client13001@example.com', 'Self', 'Self', 'Y')",
+                         "tblcldetailsupdated (ntrannumber, ncommonclientnumber, cfirmnumber, neconfirmation, cpannumber) values (13001, 13001, 'F30', 1, 'MODZZ1301K'), (13002, 13001, 'F30', 1, 'MODZZ1301K')"}
+            PcrExecute("insert into " & row)
+        Next
+    End Sub
+
+    Private Shared Sub DropClientRequests()
+        For Each table In {"tblclmast", "tblcldetails", "tblldcldetails", "tblldcldpbank", "tblclupdate", "tblclupdaterequest", "tblcladdressupdated", "tblcldetailsupdated", "tblpcrchangedetails", "tblclupdateaudit", "tblclupdaterequestaudit"}
+            PcrExecute("delete from " & table & " where ncommonclientnumber = 13001")
+        Next
+    End Sub
+
     Private Shared Function RequestStatus(tran As Integer) As String
         Return CStr(OtherMastersTests.Rows("select cstatusflag from tblclupdaterequest where ntrannumber = " & tran).Rows(0)(0))
     End Function
@@ -80,6 +102,7 @@ Partial Public Class ClmastModificationTests
     Public Sub HeadOfficeVerifiesUpdatesAndRejectsAClientsRequests()
         Dim opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification")
         Try
+            SeedClientRequests()
             Dim screen = opened.Screen
             Dim lookup = Function(name As String) CType(OtherMastersTests.Member(screen, name), DevExpress.XtraEditors.LookUpEdit)
             Assert.Equal({"Browse : Client Details Modification HOBR"}, OtherMastersTests.Click(screen, "Browse", pick:="13001"))
@@ -108,9 +131,7 @@ Partial Public Class ClmastModificationTests
             ' Clear forgets the client (the screen keeps it in shared fields).
             OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "clear").PerformClick())
             OtherMastersTests.Leave(opened)
-            PcrExecute("update tblclupdaterequest set cstatusflag = case ntrannumber when 13001 then 'B' else 'A' end, crejectremark = null where ntrannumber in (13001, 13002)")
-            PcrExecute("update tblclupdate set cstatusflag = case ntrannumber when 13001 then 'B' else 'A' end where ntrannumber in (13001, 13002)")
-            PcrExecute("update tblcldetails set cmobilenumber = '9000013001' where ncommonclientnumber = 13001")
+            DropClientRequests()
         End Try
     End Sub
 
@@ -124,6 +145,7 @@ Partial Public Class ClmastModificationTests
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
             Dim opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification")
             Try
+                SeedClientRequests()
                 Dim screen = opened.Screen
                 OtherMastersTests.Click(screen, "Browse", pick:="13002")
                 Assert.Empty(OtherMastersTests.Click(screen, "Edit"))
@@ -140,8 +162,7 @@ Partial Public Class ClmastModificationTests
             Finally
                 OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "clear").PerformClick())
                 OtherMastersTests.Leave(opened)
-                PcrExecute("delete from tblpcrchangedetails where ntrannumber = 13002")
-                PcrExecute("update tblcladdressupdated set cmobilenumber = '9000013222' where ntrannumber = 13002")
+                DropClientRequests()
             End Try
         End Using
     End Sub
@@ -154,6 +175,7 @@ Partial Public Class ClmastModificationTests
             Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
             Try
                 opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification", branch:=True)
+                SeedClientRequests()
                 Dim screen = opened.Screen
                 Assert.Empty(OtherMastersTests.Click(screen, "Edit"))
                 Assert.Equal({"Browse : Client Details Modification HOBR"}, OtherMastersTests.Click(screen, "Browse", pick:="13002"))
@@ -161,8 +183,7 @@ Partial Public Class ClmastModificationTests
                 Assert.Equal({" Do You Want To Save ?   ", "Request 13002 verified at branch"}, OtherMastersTests.Click(screen, "Save"))
                 Assert.Equal("B", RequestStatus(13002))
             Finally
-                PcrExecute("update tblclupdaterequest set cstatusflag = 'A' where ntrannumber = 13002")
-                PcrExecute("update tblclupdate set cstatusflag = 'A' where ntrannumber = 13002")
+                If opened.Screen IsNot Nothing Then DropClientRequests()
                 GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
                 If opened.Screen IsNot Nothing Then
                     OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "Clear").PerformClick())
