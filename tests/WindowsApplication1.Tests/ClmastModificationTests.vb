@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
@@ -63,5 +64,133 @@ Partial Public Class ClmastModificationTests
         Finally
             Close(screen)
         End Try
+    End Sub
+
+    ''' <summary>A client of the client master (common client 13001, L&amp;D firm F30, branch B30, CCMADMIN's common branch HO)
+    ''' with a contact change request its branch verified (13001) and one just punched (13002), each with its proposed
+    ''' contact; the tests' own rows, taken away again by <see cref="DropClientRequests"/>.</summary>
+    Private Shared Sub SeedClientRequests()
+        For Each row In {"tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, ccommonbranchcode) values (13001, 'CM13001', 'MODIFICATION CLIENT', 1, 'T', 'HO')",
+                         "tblcldetails (ncommonclientnumber, cclientfirstname, cclientlastname, cpannumber, cmobilenumber, cemailaddress) values (13001, 'MODIFICATION', 'CLIENT', 'MODZZ1301K', '9000013001', 'client13001@example.com')",
+                         "tblldcldetails (ncommonclientnumber, cfirmnumber, cbranchcode, cowncode, cterminalid) values (13001, 'F30', 'B30', 'LD13001', 'UCC13001')",
+                         "tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cuccclientcategory) values (13001, 'F30', 'B30', 'Individual')",
+                         "tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, ccontactflag, dtrandate, nserialno) values (13001, 13001, 'PCR013001', 'CM13001', 'CM13001', 'F30', 'B30', 'B', 'Y', current_date, 13001), (13002, 13001, 'PCR013002', 'CM13001', 'CM13001', 'F30', 'B30', 'A', 'Y', current_date, 13001)",
+                         "tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag, cusername) values (13001, 13001, 4, 'F30', 'B30', 'B', 'CCMADMIN'), (13002, 13001, 4, 'F30', 'B30', 'A', 'CCMADMIN')",
+                         "tblcladdressupdated (ntrannumber, ncommonclientnumber, cfirmnumber, cmobilenumber, cemailaddress, cmobilerelation, cemailrelation, cfamilyflag) values (13001, 13001, 'F30', '9000013111', 'client13001@example.com', 'Self', 'Self', 'Y'), (13002, 13001, 'F30', '9000013222', 'client13001@example.com', 'Self', 'Self', 'Y')",
+                         "tblcldetailsupdated (ntrannumber, ncommonclientnumber, cfirmnumber, neconfirmation, cpannumber) values (13001, 13001, 'F30', 1, 'MODZZ1301K'), (13002, 13001, 'F30', 1, 'MODZZ1301K')"}
+            PcrExecute("insert into " & row)
+        Next
+    End Sub
+
+    Private Shared Sub DropClientRequests()
+        For Each table In {"tblclmast", "tblcldetails", "tblldcldetails", "tblldcldpbank", "tblclupdate", "tblclupdaterequest", "tblcladdressupdated", "tblcldetailsupdated", "tblpcrchangedetails", "tblclupdateaudit", "tblclupdaterequestaudit"}
+            PcrExecute("delete from " & table & " where ncommonclientnumber = 13001")
+        Next
+    End Sub
+
+    Private Shared Function RequestStatus(tran As Integer) As String
+        Return CStr(OtherMastersTests.Rows("select cstatusflag from tblclupdaterequest where ntrannumber = " & tran).Rows(0)(0))
+    End Function
+
+    ''' <summary>
+    ''' At H.O. Browse finds a client's contact change request (13001, verified at its branch), Edit opens it and Save
+    ''' with "Verified At H.O." verifies it; after Edit again, "Update In LD" updates it and the client master holds the
+    ''' request's mobile number. With no option Save asks for one (the screen's own message); a punched request (13002)
+    ''' is rejected with its remark.
+    ''' </summary>
+    <Fact>
+    Public Sub HeadOfficeVerifiesUpdatesAndRejectsAClientsRequests()
+        Dim opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification")
+        Try
+            SeedClientRequests()
+            Dim screen = opened.Screen
+            Dim lookup = Function(name As String) CType(OtherMastersTests.Member(screen, name), DevExpress.XtraEditors.LookUpEdit)
+            Assert.Equal({"Browse : Client Details Modification HOBR"}, OtherMastersTests.Click(screen, "Browse", pick:="13001"))
+            Assert.Equal("MODIFICATION CLIENT", CStr(OtherMastersTests.Member(screen, "ctxtClientName").Text))
+            Assert.True(CType(OtherMastersTests.Member(screen, "chkContactDetails"), DevExpress.XtraEditors.CheckEdit).Checked)
+            Assert.Empty(OtherMastersTests.Click(screen, "Edit"))
+            lookup("leoption").EditValue = ""
+            Assert.Equal({"Please select Option"}, OtherMastersTests.Click(screen, "Save"))
+            lookup("leoption").EditValue = "Verified At H.O."
+            Assert.Equal({" Do You Want To Save ?   ", "Request 13001 verified at H.O."}, OtherMastersTests.Click(screen, "Save"))
+            Assert.Equal("V", RequestStatus(13001))
+            OtherMastersTests.Click(screen, "Edit")
+            lookup("leoption").EditValue = "Update In LD"
+            Assert.Contains("Request 13001 updated", OtherMastersTests.Click(screen, "Save"))
+            Assert.Equal("T", RequestStatus(13001))
+            Assert.Equal("9000013111", CStr(OtherMastersTests.Rows("select cmobilenumber from tblcldetails where ncommonclientnumber = 13001").Rows(0)(0)))
+
+            OtherMastersTests.Click(screen, "Browse", pick:="13002")
+            OtherMastersTests.Click(screen, "Edit")
+            lookup("leoption").EditValue = "Rejection At H.O."
+            OtherMastersTests.Type(screen, "ctxtRejectionRemark", "Signature differs")
+            Assert.Contains("Request 13002 rejected", OtherMastersTests.Click(screen, "Save"))
+            Assert.Equal("R", RequestStatus(13002))
+            Assert.Equal("Signature differs", CStr(OtherMastersTests.Rows("select crejectremark from tblclupdaterequest where ntrannumber = 13002").Rows(0)(0)))
+        Finally
+            ' Clear forgets the client (the screen keeps it in shared fields).
+            OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "clear").PerformClick())
+            OtherMastersTests.Leave(opened)
+            DropClientRequests()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' At H.O. a punched contact request (13002) is punched again with a changed mobile number: Save writes the screen's
+    ''' files, sends them by FTP to the import folder and SP_PROFILEUPDATE keeps the change (old and new number) as the
+    ''' request's next entry and the new number as its proposed contact.
+    ''' </summary>
+    <Fact>
+    Public Sub HeadOfficePunchKeepsAChangedMobileNumberInTheRequest()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification")
+            Try
+                SeedClientRequests()
+                Dim screen = opened.Screen
+                OtherMastersTests.Click(screen, "Browse", pick:="13002")
+                Assert.Empty(OtherMastersTests.Click(screen, "Edit"))
+                CType(OtherMastersTests.Member(screen, "leoption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Punch"
+                Dim contact = screen.GetType().GetField("loUsrcontactDetails").GetValue(screen)
+                Dim mobile = CType(contact.GetType().GetProperty("ctxtMobile", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(contact), DevExpress.XtraEditors.TextEdit)
+                mobile.Text = "9000013333"
+                Assert.Empty(OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(mobile, {New System.ComponentModel.CancelEventArgs()})))
+                Assert.Equal({" Do You Want To Save ?   ", "Request 13002 saved for client CM13001"}, OtherMastersTests.Click(screen, "Save"))
+                Assert.Contains(ftp.Received, Function(f) f.StartsWith("ChangesDetails"))
+                Dim change = OtherMastersTests.Rows("select cfieldname, coldvalue, cnewvalue from tblpcrchangedetails where ntrannumber = 13002").Rows.Cast(Of DataRow)().Single(Function(r) CStr(r(0)) = "Mobile Number")
+                Assert.Equal({"9000013222", "9000013333"}, {CStr(change(1)), CStr(change(2))})
+                Assert.Equal("9000013333", CStr(OtherMastersTests.Rows("select cmobilenumber from tblcladdressupdated where ntrannumber = 13002").Rows(0)(0)))
+            Finally
+                OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "clear").PerformClick())
+                OtherMastersTests.Leave(opened)
+                DropClientRequests()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>On a Branch login Edit, Browse and Save with "Verified At Branch" verify a punched request (13002) at
+    ''' the branch through the service's host.</summary>
+    <Fact>
+    Public Sub BranchVerifiesAPunchedRequestThroughTheService()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification", branch:=True)
+                SeedClientRequests()
+                Dim screen = opened.Screen
+                Assert.Empty(OtherMastersTests.Click(screen, "Edit"))
+                Assert.Equal({"Browse : Client Details Modification HOBR"}, OtherMastersTests.Click(screen, "Browse", pick:="13002"))
+                CType(OtherMastersTests.Member(screen, "leoption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Verified At Branch"
+                Assert.Equal({" Do You Want To Save ?   ", "Request 13002 verified at branch"}, OtherMastersTests.Click(screen, "Save"))
+                Assert.Equal("B", RequestStatus(13002))
+            Finally
+                If opened.Screen IsNot Nothing Then DropClientRequests()
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then
+                    OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "Clear").PerformClick())
+                    OtherMastersTests.Leave(opened)
+                End If
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
     End Sub
 End Class
