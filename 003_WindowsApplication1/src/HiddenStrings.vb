@@ -48,6 +48,12 @@ Namespace Global
         End Function
     End Class
 
+    Public NotInheritable Class StringDecoder
+        Public Shared Function Decode(ByVal n As Integer) As String
+            Return StringTable.GetString(n)
+        End Function
+    End Class
+
     Public NotInheritable Class EncodedStrings
         Public Shared Function GetString(ByVal n As Integer) As String
             Return Global.StringTable.GetString(n)

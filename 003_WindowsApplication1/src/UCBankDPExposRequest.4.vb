@@ -31,7 +31,7 @@ Partial Public Class UCBankDPExposRequest
     Private Sub UCBankDPExposRequest_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         Finalize()
     End Sub
-    Public Function GetDisplayQuery(Optional queryType As Integer = -1) As String Implements IRequestModule.GetDisplayQuery
+    Public Function GetDisplayQuery(Optional queryType As Integer = -1) As String Implements IDataOperations.GetDisplayQuery
         Try
             Dim strsql As String = String.Empty
 
@@ -186,7 +186,7 @@ Partial Public Class UCBankDPExposRequest
         Return DoGridValidations(True) AndAlso DoGridValidationsDp(True)
     End Function
 
-    Public Function GetDocumentImageQuery() As String Implements IRequestModule.GetDocumentImageQuery
+    Public Function GetDocumentImageQuery() As String Implements IDataOperations.GetDocumentImageQuery
         Return GetDocImgQueryCommon(Constants.Query_GetBankDpExposDocImgs)
     End Function
 

@@ -105,7 +105,7 @@ Partial Public Class UCEContDietSegRequest : Inherits UCRequestModuleBase
         Return True
     End Function
 
-    Public Function GetDocumentImageQuery() As String
+    Public Function GetDocumentImageQuery() As String Implements IDataOperations.GetDocumentImageQuery
         Return GetDocImgQueryCommon("19")
     End Function
 

@@ -76,7 +76,7 @@ Partial Public Class UCThirdPartyRequest
     ''' The saved master row is loaded first and then the POA rows. Both are keyed on the current
     ''' common client number, transaction number and firm number.
     ''' </summary>
-    Public Overloads Function LoadRequestData() As Boolean Implements IGridOperations.LoadRequestData
+    Public Overloads Function LoadRequestData() As Boolean Implements IDataOperations.LoadRequestData
 
         'Get Master data 
         Dim dt As DataTable = GetData(GetDisplayQuery(), ConfiginforObj)
@@ -111,7 +111,7 @@ Partial Public Class UCThirdPartyRequest
     ''' The default of -1 returns the master query, 1 the holder lookup, and 2 the POA rows. Any
     ''' other value gets an empty query.
     ''' </summary>
-    Public Function GetDisplayQuery(Optional ByVal queryType As Integer = -1) As String Implements IGridOperations.GetDisplayQuery
+    Public Function GetDisplayQuery(Optional ByVal queryType As Integer = -1) As String Implements IDataOperations.GetDisplayQuery
 
         Dim sQuery As String = String.Empty
 
@@ -163,7 +163,7 @@ Partial Public Class UCThirdPartyRequest
         Return sQuery
     End Function
 
-    Public Function GetDocumentImageQuery() As String Implements IGridOperations.GetDocumentImageQuery
+    Public Function GetDocumentImageQuery() As String Implements IDataOperations.GetDocumentImageQuery
         Return GetDocImgQueryCommon(CommonConstants.TABLE_DOCUMENTS_THIRD_PARTY_REQUESTS)
     End Function
 

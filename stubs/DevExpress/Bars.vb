@@ -1010,4 +1010,21 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property Link As BarItemLink
         Public ReadOnly Property PrevLink As BarItemLink
     End Class
+
+    ''' <summary>A panel that a bar item drops down: ShowPopup shows it at a screen point over its form, HidePopup hides it.</summary>
+    Public Class PopupControlContainer
+        Inherits DevExpress.XtraEditors.PanelControl
+        Public Sub New(container As System.ComponentModel.IContainer)
+        End Sub
+        Public Property Manager As BarManager
+        Public Property ShowSizeGrip As Boolean
+        Public Sub ShowPopup(p As Point)
+            If Parent IsNot Nothing Then Location = Parent.PointToClient(p)
+            Visible = True
+            BringToFront()
+        End Sub
+        Public Sub HidePopup()
+            Visible = False
+        End Sub
+    End Class
 End Namespace

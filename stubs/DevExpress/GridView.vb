@@ -913,6 +913,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event PopupMenuShowing As PopupMenuShowingEventHandler
         Public Event CustomDrawCell As RowCellCustomDrawEventHandler
         Public Event CustomDrawRowIndicator As RowIndicatorCustomDrawEventHandler
+        ''' <summary>A group row about to be painted; this view shows no group rows, so it is never raised.</summary>
+        Public Event CustomDrawGroupRow As Global.DevExpress.XtraGrid.Views.Base.RowObjectCustomDrawEventHandler
 
         Public Sub New()
         End Sub
@@ -1231,6 +1233,19 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
     End Class
+
+    Public Delegate Sub RowObjectCustomDrawEventHandler(sender As Object, e As RowObjectCustomDrawEventArgs)
+
+    ''' <summary>A row part about to be painted: its handle and its layout (Info).</summary>
+    Public Class RowObjectCustomDrawEventArgs
+        Inherits EventArgs
+        Public Sub New(rowHandle As Integer, info As Object)
+            Me.RowHandle = rowHandle : Me.Info = info
+        End Sub
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Info As Object
+        Public Property Handled As Boolean
+    End Class
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
@@ -1254,6 +1269,13 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
     End Enum
 
     ''' <summary>What is under a point of a grid view.</summary>
+    ''' <summary>A group row's column and texts.</summary>
+    Public Class GridGroupRowInfo
+        Public Property Column As GridColumn
+        Public Property GroupText As String
+        Public Property GroupValueText As String
+    End Class
+
     Public Class GridHitInfo
         Public Property HitTest As GridHitTest
         Public Property RowHandle As Integer = GridControlRows.InvalidRowHandle

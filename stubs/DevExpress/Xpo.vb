@@ -67,3 +67,10 @@ Namespace DevExpress.Data
         End Function
     End Class
 End Namespace
+
+Namespace DevExpress.Data.WcfLinq
+    ''' <summary>A data source over a WCF data service: the program's designers place it and bind nothing to it.</summary>
+    Public Class WcfInstantFeedbackSource
+        Inherits System.ComponentModel.Component
+    End Class
+End Namespace
