@@ -4,7 +4,7 @@ Option Compare Text
 ''' One bank account row held in BankDPExposureRequest.BankDetail. It has its own change flag, so
 ''' changed rows can be picked out from unchanged ones.
 ''' </summary>
-Public Class BankDetail
+Partial Public Class BankDetail
     Inherits RequestStructBase
    
     ''' <summary>

@@ -4,7 +4,7 @@ Option Compare Text
 ''' One bank account row held in BankDPExposureRequest.BankDetailDp. It has the same fields and
 ''' change tracking as BankDetail, but is kept as a separate type and collection.
 ''' </summary>
-Public Class BankDetailDp
+Partial Public Class BankDetailDp
     Inherits RequestStructBase
 
     ''' <summary>

@@ -130,7 +130,7 @@ End Module
 
 ''' <summary>The other program's menu host, through which the keyboard piece names the menu items that open the
 ''' client master: this program's menu form.</summary>
-Friend NotInheritable Class Globals
+Partial Friend NotInheritable Class Globals
     Friend Shared ReadOnly Property MenuHost As Globals = New Globals
     Friend ReadOnly Property MenuGroups As Globals
         Get

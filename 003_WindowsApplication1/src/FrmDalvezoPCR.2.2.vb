@@ -97,7 +97,7 @@ Partial Public Class FrmDalvezoPCR
             ' The request type is held in each button's ForeColor ARGB value, so this counts
             ' buttons whose colour integer equals RequestType. Changing a button's colour changes
             ' which request it reports.
-            Dim count = ListProfButtons.Where(Of SimpleButton)(Function(ad As SimpleButton) CInt(ad.Appearance.ForeColor.ToArgb()) = RequestType).[Select](Of SimpleButton)(Function(ad As SimpleButton) ad).Count()
+            Dim count = ListProfButtons.Where(Function(ad As SimpleButton) CInt(ad.Appearance.ForeColor.ToArgb()) = RequestType).[Select](Of SimpleButton)(Function(ad As SimpleButton) ad).Count()
             If count = 0 Then
                 Return False
             End If

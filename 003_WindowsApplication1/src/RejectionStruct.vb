@@ -2,7 +2,7 @@
 ''' Only RequestType, RejReason and CRejectRemark notify bound views when set. The other fields
 ''' change silently.
 ''' </summary>
-Public Class RejectionStruct
+Partial Public Class RejectionStruct
     Inherits RequestStructBase
     Private _RequestTransNo As Integer
     Private _TransNumber As Integer

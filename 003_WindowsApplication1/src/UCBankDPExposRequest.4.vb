@@ -191,7 +191,7 @@ Partial Public Class UCBankDPExposRequest
     End Function
 
 
-    Public Sub AddRow() Implements IGridOperations.AddRow
+    Public Overloads Sub AddRow() Implements IGridOperations.AddRow
         Dim clearNomAllocation As IGridOperations.ValidateFunction = AddressOf clearAllocation
         Dim backupnominee As IGridOperations.ValidateFunction = AddressOf bckupNominee
 
@@ -206,7 +206,7 @@ Partial Public Class UCBankDPExposRequest
         End If
     End Sub
 
-    Public Sub DeleteRow() Implements IGridOperations.DeleteRow
+    Public Overloads Sub DeleteRow() Implements IGridOperations.DeleteRow
         If grConBankDetail.Focused Then
             With grConBankDetail.MainView
                 DeleteRow(CType(grConBankDetail.MainView, GridView), Nothing, .Equals(grVwBankDetail), .Equals(grVwDpDetail), False, False, Nothing)

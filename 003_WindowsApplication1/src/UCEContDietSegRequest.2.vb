@@ -225,7 +225,7 @@ Partial Public Class UCEContDietSegRequest
     Private Function ValidateGrid_SegDetail() As Boolean
         If Not grVwSegment.DataSource Is Nothing Then
             For index As Integer = 0 To grVwSegment.RowCount - 1
-                Dim segmentDetail As SegmentDetail = TryCast(grVwSegment.DataSource(index), CCMService.Entity.SegmentDetail)
+                Dim segmentDetail As SegmentDetail = TryCast(grVwSegment.DataSource(index), SegmentDetail)
 
                 If String.IsNullOrEmpty(segmentDetail.Exchange) Then
                     moCcmTooltip.ShowToolTip("Kindly enter Exchange", grVwSegment, index, colExch, SystemIcons.Information.ToBitmap)
@@ -233,7 +233,7 @@ Partial Public Class UCEContDietSegRequest
                 End If
             Next
             For index As Integer = 0 To grVwSegment.RowCount - 1
-                Dim segmentDetail As SegmentDetail = TryCast(grVwSegment.DataSource(index), CCMService.Entity.SegmentDetail)
+                Dim segmentDetail As SegmentDetail = TryCast(grVwSegment.DataSource(index), SegmentDetail)
 
                 If String.IsNullOrEmpty(segmentDetail.SegActivated) Then
                     moCcmTooltip.ShowToolTip("Kindly choose the  Activited", grVwSegment, index, colSegActivated, SystemIcons.Information.ToBitmap)
@@ -250,7 +250,7 @@ Partial Public Class UCEContDietSegRequest
     Private Function ValidateGrid_ComdetDetail() As Boolean
         If Not grvwCommodityDet.DataSource Is Nothing Then
             For index As Integer = 0 To grvwCommodityDet.RowCount - 1
-                Dim commDetail As CommodityDetail = TryCast(grvwCommodityDet.DataSource(index), CCMService.Entity.CommodityDetail)
+                Dim commDetail As CommodityDetail = TryCast(grvwCommodityDet.DataSource(index), CommodityDetail)
 
                 If String.IsNullOrEmpty(commDetail.CommExchange) Then
                     moCcmTooltip.ShowToolTip("Kindly enter Exchange", grvwCommodityDet, index, colCommExchange, SystemIcons.Information.ToBitmap)
@@ -258,7 +258,7 @@ Partial Public Class UCEContDietSegRequest
                 End If
             Next
             For index As Integer = 0 To grvwCommodityDet.RowCount - 1
-                Dim commDetail As CommodityDetail = TryCast(grvwCommodityDet.DataSource(index), CCMService.Entity.CommodityDetail)
+                Dim commDetail As CommodityDetail = TryCast(grvwCommodityDet.DataSource(index), CommodityDetail)
 
                 If String.IsNullOrEmpty(commDetail.CommodityItem) Then
                     moCcmTooltip.ShowToolTip("Kindly enter Commodity Item", grvwCommodityDet, index, colCommItem, SystemIcons.Information.ToBitmap)

@@ -61,12 +61,6 @@ Partial Public Class frmMenu
         mnuImpDalvezoSign.Enabled = False
     End Sub
 
-    Private Sub mnuDalvezoPCR_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoPCR.ItemClick
-        FrmDalvezoPCR.MdiParent = Me
-        FrmDalvezoPCR.Show()
-        mnuDalvezoPCR.Enabled = False
-    End Sub
-
     Private Sub mnurptPCRModifyLet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptPCRModifyLet.ItemClick
 
         ' pnMenuIndex is set on the default instance before it is shown. The related menu items

@@ -398,4 +398,10 @@ Partial Public Class frmMenu
         mnuDalvezoSeriesBlock.Enabled = False
     End Sub
 
+    Private Sub mnuDalvezoPCR_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoPCR.ItemClick
+        FrmDalvezoPCR.MdiParent = Me
+        FrmDalvezoPCR.Show()
+        mnuDalvezoPCR.Enabled = False
+    End Sub
+
 End Class

@@ -423,6 +423,31 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         Public Property CollapsePanel As SplitCollapsePanel
+        Private _panel2 As SplitGroupPanel
+        ''' <summary>The second panel's content (its MinSize is the container's Panel2MinSize).</summary>
+        Public Shadows ReadOnly Property Panel2 As SplitGroupPanel
+            Get
+                If _panel2 Is Nothing Then
+                    _panel2 = New SplitGroupPanel With {.Dock = DockStyle.Fill, .Owner = Me}
+                    MyBase.Panel2.Controls.Add(_panel2)
+                End If
+                Return _panel2
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>A panel of a split container.</summary>
+    Public Class SplitGroupPanel
+        Inherits Panel
+        Friend Owner As SplitContainerControl
+        Public Property MinSize As Integer
+            Get
+                Return Owner.Panel2MinSize
+            End Get
+            Set(value As Integer)
+                Owner.Panel2MinSize = value
+            End Set
+        End Property
     End Class
 
     ''' <summary>A panel that scrolls its content.</summary>
@@ -655,6 +680,15 @@ Namespace DevExpress.XtraEditors.DXErrorProvider
 End Namespace
 
 Namespace DevExpress.XtraTab
+    Public Enum ClosePageButtonShowMode
+        [Default]
+        InActiveTabPageHeader
+        InAllTabPageHeaders
+        InActiveTabPageAndTabControlHeader
+        InAllTabPagesAndTabControlHeader
+        InTabControlHeader
+    End Enum
+
     Public Class PageAppearance
         Public ReadOnly Property Header As New AppearanceObject
         Public ReadOnly Property HeaderActive As New AppearanceObject

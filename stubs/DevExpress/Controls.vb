@@ -51,6 +51,8 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
         Public ReadOnly Property Appearance As New AppearanceObject
         Public Property FormBorderEffect As Integer
+        Public Property ActiveGlowColor As Color
+        Public Property InactiveGlowColor As Color
         Public ReadOnly Property IconOptions As New FormIconOptions With {.Owner = Me}
 
         Public Sub New()
@@ -113,6 +115,31 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
+    Public Enum LineLocation
+        [Default]
+        Top
+        Bottom
+        Center
+        Left
+        Right
+    End Enum
+
+    Public Enum ImageAlignToText
+        None
+        LeftTop
+        LeftCenter
+        LeftBottom
+        RightTop
+        RightCenter
+        RightBottom
+        TopLeft
+        TopCenter
+        TopRight
+        BottomLeft
+        BottomCenter
+        BottomRight
+    End Enum
+
     ''' <summary>A label; its Appearance sets colours, font and alignment.</summary>
     Public Class LabelControl
         Inherits Label
@@ -122,6 +149,7 @@ Namespace DevExpress.XtraEditors
         Public Property LineVisible As Boolean
         Public Property LineOrientation As LineOrientation
         Public Property ImageAlignToText As Integer
+        Public Property LineLocation As LineLocation
         Public Shadows Property BorderStyle As BorderStyles
         Public Property StyleController As IStyleController
         Public Property ToolTipController As ToolTipController

@@ -1016,6 +1016,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
+        Public Sub BeginSort()
+        End Sub
+        Public Sub EndSort()
+        End Sub
         Public Sub ExpandAllGroups()
         End Sub
 
@@ -1158,6 +1162,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Next
             Return t
         End Function
+
+        Public Sub RestoreLayoutFromXml(path As String, options As Object)
+            RestoreLayoutFromXml(path)
+        End Sub
 
         Public Sub RestoreLayoutFromXml(path As String)
             If Not IO.File.Exists(path) Then Return

@@ -163,6 +163,24 @@ Namespace DevExpress.XtraGrid.Columns
 End Namespace
 
 Namespace DevExpress.XtraNavBar
+    Public Enum NavBarViewKind
+        [Default]
+        ExplorerBar
+        SideBar
+        NavigationPane
+    End Enum
+
+    ''' <summary>The appearances of a navigation bar's parts.</summary>
+    Public Class NavBarAppearances
+        Inherits AppearanceObject
+        Public ReadOnly Property Button As New AppearanceObject
+        Public ReadOnly Property GroupBackground As New AppearanceObject
+        Public ReadOnly Property GroupHeader As New AppearanceObject
+        Public ReadOnly Property GroupHeaderActive As New AppearanceObject
+        Public ReadOnly Property GroupHeaderHotTracked As New AppearanceObject
+        Public ReadOnly Property GroupHeaderPressed As New AppearanceObject
+    End Class
+
     Public Class NavBarLinkEventArgs
         Inherits EventArgs
         Public Sub New(link As NavBarItemLink)
@@ -314,7 +332,7 @@ Namespace DevExpress.XtraNavBar
         Implements ISupportInitialize
         Public ReadOnly Property Groups As New NavBarGroupCollection With {.Owner = Me}
         Public ReadOnly Property Items As New NavBarItemCollection
-        Public ReadOnly Property Appearance As New AppearanceObject
+        Public ReadOnly Property Appearance As New NavBarAppearances
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
         Public Property ActiveGroup As NavBarGroup
         Public Property View As Object

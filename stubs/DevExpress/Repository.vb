@@ -699,6 +699,7 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItem
         Public ReadOnly Property Items As New RadioGroupItemCollection
         Public Property Columns As Integer
+        Public Property GlyphAlignment As HorzAlignment
         Public Event SelectedIndexChanged As EventHandler
         Public Sub New()
             AddHandler Items.CollectionChanged, Sub() OnChanged()

@@ -119,6 +119,7 @@ Namespace DevExpress.Utils
                 _useBorderColor = value
             End Set
         End Property
+        Public Property UseImageAlign As Boolean
         Public Property UseImage As Boolean
             Get
                 Return _useImage
@@ -177,6 +178,7 @@ Namespace DevExpress.Utils
         Private _font As Font
         Public ReadOnly Property Options As New AppearanceOptions With {.Owner = Me}
         Public ReadOnly Property TextOptions As New TextOptions With {.Owner = Me}
+        Public Property ImageAlign As ContentAlignment = ContentAlignment.MiddleCenter
         Public Event Changed As EventHandler
 
         Public Property BackColor As Color

@@ -134,4 +134,18 @@ Partial Public Class ClmastModificationTests
             End Try
         End Using
     End Sub
+    ''' <summary>Profile Change Request opens FrmDalvezoPCR from its menu item with its toolbar and no client.</summary>
+    <Fact>
+    Public Sub ProfileChangeRequestOpensFromItsMenuItem()
+        Dim pcr = OtherMastersTests.Opened("mnuDalvezoPCR", "FrmDalvezoPCR")
+        Try
+            Dim screen = pcr.Screen
+            Assert.False(pcr.Button.Enabled)
+            Assert.Equal({"Edit", "Save", "Browse", "Find", "Exit"}, OtherMastersTests.Buttons(screen).Select(Function(i) i.Name).Where(Function(n) {"Edit", "Save", "Browse", "Find", "Exit"}.Contains(n)).ToArray())
+            Assert.Equal("", CStr(OtherMastersTests.Member(screen, "butEditClientCode").Text))
+        Finally
+            OtherMastersTests.Leave(pcr)
+        End Try
+    End Sub
+
 End Class

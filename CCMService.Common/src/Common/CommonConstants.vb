@@ -16,6 +16,23 @@ Namespace Common
         Public Const AppName_Url As String = "?viaAppName="
         Public Const Token_Url As String = "&token="
         Public Const ip_Adderss_url As String = "&gatewayAccessToken="
+        ''' <summary>SQL pieces, tables, columns and messages of the client's PCR third party request page.</summary>
+        Public Const PERIOD As String = "."
+        Public Const COMMA As String = ","
+        Public Const SINGLE_INVERTED_COMMA As String = "'"
+        Public Const ASTERIK As String = "*"
+        Public Const TABLE_THIRD_PARTY_MASTER As String = "MFSS_THIRD_PARTY_MASTER"
+        Public Const TABLE_THD_PARTY_POA_DET As String = "MFSS_THIRD_PARTY_POA_DET"
+        Public Const TABLE_MFSS_CLIENT_MASTER As String = "MFSS_CLIENT_MASTER"
+        Public Const CLIENT_CODE As String = "CCM_CD"
+        Public Const ColConsHolder As String = "HOLDER"
+        Public Const ColClientName As String = "CLIENT_NAME"
+        Public Const ColConsPoatype As String = "POATYPE"
+        ''' <summary>The request types whose documents the third party page shows.</summary>
+        Public Const TABLE_DOCUMENTS_THIRD_PARTY_REQUESTS As String = "5,6,7,9,17,18,21"
+        Public Const HOLDER_MISSING As String = "Holder cannot be blank."
+        Public Const POA_ID_MISSING As String = "POA Id cannot be blank."
+        Public Const ACTIVE_DATE As String = "Activation date cannot be blank."
     End Class
 
     ''' <summary>Texts, result codes and procedure parameters of the service's NLDACMS update (CCManager.svc.vb).</summary>
@@ -38,6 +55,12 @@ Namespace Common
         ''' <summary>The separators the client's group master splits its answers by, under this class's name.</summary>
         Public Const vbTab As String = Microsoft.VisualBasic.ControlChars.Tab
         Public Const vbCrLf As String = Microsoft.VisualBasic.ControlChars.CrLf
+        ''' <summary>The client's PCR bank, DP and exposure page: the request types of its documents and its scenario columns.</summary>
+        Public Const Query_GetBankDpExposDocImgs As String = "1,2,10"
+        Public Const CONST_SCENARIO_TYPE As String = "SCENARIOTYPE"
+        Public Const CONST_SCENARIO_CODE As String = "SCENARIODESCRIPTION"
+        Public Const CONST_SCENARIO_TYPE_DROPDOWN_TEXT As String = "Scenario Type"
+        Public Const CONST_SCENARIO_DESC_DROPDOWN_TEXT As String = "Scenario Description"
     End Class
 
     ''' <summary>SQL of the service's NLDACMS update; the caller appends the request's key.</summary>
