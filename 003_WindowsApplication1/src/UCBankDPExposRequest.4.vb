@@ -31,7 +31,7 @@ Partial Public Class UCBankDPExposRequest
     Private Sub UCBankDPExposRequest_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         Finalize()
     End Sub
-    Public Function GetDisplayQuery(Optional queryType As Integer = -1) As String Implements IRequestModule.GetDisplayQuery
+    Public Function GetDisplayQuery(Optional queryType As Integer = -1) As String Implements IDataOperations.GetDisplayQuery
         Try
             Dim strsql As String = String.Empty
 
@@ -186,12 +186,12 @@ Partial Public Class UCBankDPExposRequest
         Return DoGridValidations(True) AndAlso DoGridValidationsDp(True)
     End Function
 
-    Public Function GetDocumentImageQuery() As String Implements IRequestModule.GetDocumentImageQuery
+    Public Function GetDocumentImageQuery() As String Implements IDataOperations.GetDocumentImageQuery
         Return GetDocImgQueryCommon(Constants.Query_GetBankDpExposDocImgs)
     End Function
 
 
-    Public Sub AddRow() Implements IGridOperations.AddRow
+    Public Overloads Sub AddRow() Implements IGridOperations.AddRow
         Dim clearNomAllocation As IGridOperations.ValidateFunction = AddressOf clearAllocation
         Dim backupnominee As IGridOperations.ValidateFunction = AddressOf bckupNominee
 
@@ -206,7 +206,7 @@ Partial Public Class UCBankDPExposRequest
         End If
     End Sub
 
-    Public Sub DeleteRow() Implements IGridOperations.DeleteRow
+    Public Overloads Sub DeleteRow() Implements IGridOperations.DeleteRow
         If grConBankDetail.Focused Then
             With grConBankDetail.MainView
                 DeleteRow(CType(grConBankDetail.MainView, GridView), Nothing, .Equals(grVwBankDetail), .Equals(grVwDpDetail), False, False, Nothing)

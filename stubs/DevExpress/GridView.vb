@@ -913,6 +913,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event PopupMenuShowing As PopupMenuShowingEventHandler
         Public Event CustomDrawCell As RowCellCustomDrawEventHandler
         Public Event CustomDrawRowIndicator As RowIndicatorCustomDrawEventHandler
+        ''' <summary>A group row about to be painted; this view shows no group rows, so it is never raised.</summary>
+        Public Event CustomDrawGroupRow As Global.DevExpress.XtraGrid.Views.Base.RowObjectCustomDrawEventHandler
 
         Public Sub New()
         End Sub
@@ -1014,6 +1016,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
+        Public Sub BeginSort()
+        End Sub
+        Public Sub EndSort()
+        End Sub
         Public Sub ExpandAllGroups()
         End Sub
 
@@ -1157,6 +1163,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return t
         End Function
 
+        Public Sub RestoreLayoutFromXml(path As String, options As Object)
+            RestoreLayoutFromXml(path)
+        End Sub
+
         Public Sub RestoreLayoutFromXml(path As String)
             If Not IO.File.Exists(path) Then Return
             Dim t As New DataTable()
@@ -1249,6 +1259,19 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
     End Class
+
+    Public Delegate Sub RowObjectCustomDrawEventHandler(sender As Object, e As RowObjectCustomDrawEventArgs)
+
+    ''' <summary>A row part about to be painted: its handle and its layout (Info).</summary>
+    Public Class RowObjectCustomDrawEventArgs
+        Inherits EventArgs
+        Public Sub New(rowHandle As Integer, info As Object)
+            Me.RowHandle = rowHandle : Me.Info = info
+        End Sub
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Info As Object
+        Public Property Handled As Boolean
+    End Class
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
@@ -1278,6 +1301,13 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
     End Class
 
     ''' <summary>What is under a point of a grid view.</summary>
+    ''' <summary>A group row's column and texts.</summary>
+    Public Class GridGroupRowInfo
+        Public Property Column As GridColumn
+        Public Property GroupText As String
+        Public Property GroupValueText As String
+    End Class
+
     Public Class GridHitInfo
         Public Property HitTest As GridHitTest
         Public Property RowHandle As Integer = GridControlRows.InvalidRowHandle
