@@ -1198,8 +1198,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event CustomFilterDialog As CustomFilterDialogEventHandler
         Public Event CustomFilterDisplayText As Global.DevExpress.XtraEditors.Controls.ConvertEditValueEventHandler
         Public Event CustomRowFilter As Global.DevExpress.XtraGrid.Views.Base.RowFilterEventHandler
-        ''' <summary>Raised as a group row is drawn; the stand-in shows no group rows, so it raises none.</summary>
-        Public Event CustomDrawGroupRow As Global.DevExpress.XtraGrid.Views.Base.RowObjectCustomDrawEventHandler
 
         ''' <summary>The value a group row groups by: the stand-in shows no group rows, so it is the row's own cell.</summary>
         Public Function GetGroupRowValue(rowHandle As Integer, column As GridColumn) As Object
@@ -1260,18 +1258,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
     End Class
 
-    Public Delegate Sub RowObjectCustomDrawEventHandler(sender As Object, e As RowObjectCustomDrawEventArgs)
-
-    ''' <summary>A row part about to be painted: its handle and its layout (Info).</summary>
-    Public Class RowObjectCustomDrawEventArgs
-        Inherits EventArgs
-        Public Sub New(rowHandle As Integer, info As Object)
-            Me.RowHandle = rowHandle : Me.Info = info
-        End Sub
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Info As Object
-        Public Property Handled As Boolean
-    End Class
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
@@ -1294,19 +1280,14 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         ColumnFilterButton
     End Enum
 
-    ''' <summary>What a group row shows: the column it groups by and its text.</summary>
-    Public Class GridGroupRowInfo
-        Public Property Column As GridColumn
-        Public Property GroupText As String
-    End Class
-
-    ''' <summary>What is under a point of a grid view.</summary>
     ''' <summary>A group row's column and texts.</summary>
     Public Class GridGroupRowInfo
         Public Property Column As GridColumn
         Public Property GroupText As String
         Public Property GroupValueText As String
     End Class
+
+    ''' <summary>What is under a point of a grid view.</summary>
 
     Public Class GridHitInfo
         Public Property HitTest As GridHitTest
