@@ -1,5 +1,16 @@
 ' The event types that frmBankDetailMaster, frmAddressChangeMaster and frmNomineeDetails (group
 ' A1-client-modification) declare and no file holds; out of the build with those screens.
+Partial Public Class frmAddressChangeMaster
+    ' The screen's events carry no values: their handlers and RaiseEvent calls take no arguments.
+    Private Delegate Sub GotoFirstRecordRequestedEventHandler()
+    Private Delegate Sub ToolbarActionAEventHandler()
+    Private Delegate Sub ToolbarActionBEventHandler()
+    Private Delegate Sub BrowseRequestedEventHandler()
+    Private Delegate Sub CloseRequestedEventHandler()
+    Private Delegate Sub ToolbarActionCEventHandler()
+    Private Event SaveClick()
+End Class
+
 Partial Public Class frmNomineeDetails
     ' The screen's events carry no values: their handlers and RaiseEvent calls take no arguments.
     Public Delegate Sub NomineeAddEventHandler()

@@ -634,7 +634,6 @@ Partial Class frmAddressChangeMaster
         Me.RepositoryItemCheckEdit293 = New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
         Me.RepositoryItemCheckEdit294 = New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
         Me.RepositoryItemCheckEdit295 = New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
-        Me.cmdClientSearch = New DevExpress.XtraEditors.SimpleButton()
         Me.barDockControlTop.Name = "barDockControlTop"
         Me.barDockControlBottom.Name = "barDockControlBottom"
         Me.barDockControlLeft.Name = "barDockControlLeft"
@@ -951,7 +950,6 @@ Partial Class frmAddressChangeMaster
         Me.lblfather.Name = "lblfather"
         Me.ctxtGenfathername.Name = "ctxtGenfathername"
         Me.LayoutControlItem1.Name = "LayoutControlItem1"
-        Me.cmdClientSearch.Name = "cmdClientSearch"
         ' The toolbar (its buttons come from LD_ToolBar as the form loads) and the status items.
         Me.brMainMenu.Bars.Add(Me.Bar2)
         Me.brMainMenu.DockControls.Add(Me.barDockControlTop)
@@ -971,7 +969,7 @@ Partial Class frmAddressChangeMaster
         Me.TabCDSL.Text = "CDSL"
         Me.TabNSDL.Text = "NSDL"
         Me.TabControl1.TabPages.AddRange(New System.Windows.Forms.TabPage() {Me.TabLD, Me.TabCDSL, Me.TabNSDL})
-        Place(Me.grpClientDetails, 8, 118, 22, New System.Windows.Forms.Control() {Me.ctxtclientcode, Me.cmdClientSearch, Me.ctxtAccountType, Me.ctxtClientName, Me.ctxtLdCode, Me.ctxtCdslBoId, Me.ctxtNsdlBoId, Me.cTxtLdStatus, Me.cTxtCdslStatus, Me.cTxtNsdlStatus, Me.sblblClstatus, Me.sblbldtInward, Me.sblblmaker, Me.cmdTransmit, Me.CmdShowSign, Me.DnFillDisplay})
+        Place(Me.grpClientDetails, 8, 118, 22, New System.Windows.Forms.Control() {Me.ctxtclientcode, Me.ctxtAccountType, Me.ctxtClientName, Me.ctxtLdCode, Me.ctxtCdslBoId, Me.ctxtNsdlBoId, Me.cTxtLdStatus, Me.cTxtCdslStatus, Me.cTxtNsdlStatus, Me.sblblClstatus, Me.sblbldtInward, Me.sblblmaker, Me.cmdTransmit, Me.CmdShowSign, Me.DnFillDisplay})
         Place(Me.pnlPANWiseModify, 3, 330, 2, New System.Windows.Forms.Control() {Me.chkPANwiseUpdate, Me.lePANClientDetails})
         Place(Me.TabLD, 3, 330, 6, New System.Windows.Forms.Control() {Me.ctxtGenpermpin, Me.ctxtGenpermcity, Me.ctxtGenpermline3, Me.ctxtGenpermline2, Me.ctxtGenpermline1, Me.chkldContactFlag, Me.ctxtGenisdstdno, Me.ctxtGenFax, Me.ctxtGenResno, Me.ctxtGenReferredby, Me.ctxtGenMobileNo, Me.ctxtGenOfficeno, Me.chkldAddressFlag, Me.ctxtGencorreline1, Me.ctxtGencorreline2, Me.ctxtGencorreline3, Me.ctxtGencorrecity, Me.ctxtGencorrepin, Me.chkldEmailFlag, Me.ctxtldbccemailaddress, Me.ctxtldccemailaddress, Me.ctxtGencorreemail, Me.chkldEmailVerifyFlag, Me.chkldMobileVerifyFlag, Me.chkldFamilyFlag, Me.leldmobilefamily, Me.leldEmailFamily, Me.chkGenSameasCorresp, Me.chksameascorreaddrflag, Me.CheckEdit1, Me.lefhkraAnnualIncome, Me.chkldOtherDetailsFlag, Me.chkldeconfirmation, Me.ddpfhkranetworthdt, Me.ctxtgstnumber, Me.chkldGSTflag, Me.leservicebranch, Me.ctxtemailauthperson, Me.ctxtmobileauthperson, Me.leGenpermstate, Me.ctxtGenpermcountry, Me.leGencorrestate, Me.ctxtGencorrecountry, Me.chkSmartRegIndicator, Me.chkRTAEmailFlag, Me.chkStatementFlag, Me.leCasMode, Me.leAnnualReport, Me.chkOtherDetails, Me.ctxtnetworth, Me.ddincomedate, Me.ctxtmothername, Me.leFatherSpousePrefix, Me.leFatherSpouseFlag, Me.ctxtGenfathername})
         Place(Me.TabCDSL, 3, 330, 6, New System.Windows.Forms.Control() {Me.chkcdslAddressFlag, Me.ctxtcdslpermanentaddr1, Me.ctxtcdslpermanentaddr2, Me.ctxtcdslpermanentaddr3, Me.ctxtcdslpermanentcity, Me.ctxtcdslpermanentpin, Me.ctxtcdslcorraddress1, Me.ctxtcdslcorraddress2, Me.ctxtcdslcorraddress3, Me.ctxtcdslcorrcity, Me.ctxtcdslcorrpincode, Me.ctxtcdslcorrfax, Me.ctxtcdslcorremail, Me.ctxtcdslcorrtelephone, Me.chkCDSLForeign, Me.ctxtcdslforeignfax, Me.ctxtcdslforeignstate, Me.ctxtcdslforeigncountry, Me.ctxtcdslforeignzip, Me.ctxtcdslforeigncity, Me.ctxtcdslforeignphone, Me.ctxtcdslforeignaddress3, Me.ctxtcdslforeignaddress2, Me.ctxtcdslforeignaddress1, Me.chkcdslContactDetails, Me.ctxtcdslperfax, Me.chksameascorreaddrflagcdsl, Me.chkcdslsameasldcontact, Me.chkcdslallwsms, Me.ctxtcdslGstNumber, Me.chkcdslGSTflag, Me.lecdslservicebranch, Me.chkcdslFamilyFlag, Me.lecdslEmailFamily, Me.lecdslmobilefamily, Me.lecdslpermanentcountry, Me.ctxtcdslpermanentstate, Me.ctxtcdslcorrstate, Me.lecdslcorrcountry, Me.ctxtcdslcorrisdcode, Me.ctxtcdslEmailforSMS, Me.ctxtcdslmobile3, Me.ctxtcdslmobile2, Me.leCDSLAnnualIncome, Me.ctxtcdslfatherhusbandname})

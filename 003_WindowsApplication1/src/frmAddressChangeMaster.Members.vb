@@ -8,15 +8,6 @@ Partial Public Class frmAddressChangeMaster
     Public Delegate Sub CustomEvent4EventHandler()
     Public Delegate Sub CustomEvent5EventHandler()
     Public Delegate Sub CustomEvent6EventHandler()
-    Private Delegate Sub GotoFirstRecordRequestedEventHandler()
-    Private Delegate Sub ToolbarActionAEventHandler()
-    Private Delegate Sub ToolbarActionBEventHandler()
-    Private Delegate Sub BrowseRequestedEventHandler()
-    Private Delegate Sub CloseRequestedEventHandler()
-    Private Delegate Sub ToolbarActionCEventHandler()
-    Private Event SaveClick()
-    ' The client search button that frmAddressChangeMaster.5 handles; no designer piece declares it.
-    Friend WithEvents cmdClientSearch As DevExpress.XtraEditors.SimpleButton
     ' The toolbar events the form's ItemClick (frmAddressChangeMaster.8) raises; no piece handles them.
     Private Event cmdAdd_Click()
     Private Event cmdCancel_Click()
@@ -24,7 +15,8 @@ Partial Public Class frmAddressChangeMaster
     Private Event CmdPreview_Click()
     Private Event cmdexit_Click()
 
-    ' The menu item that opens the screen; frmAddressChangeMaster.4 enables it again as the screen closes.
+    ' The menu item that opens the screen (IMenuDetails); frmAddressChangeMaster.4, which waits, enables it again as the
+    ' screen closes.
     Public ReadOnly Property Menu As DevExpress.XtraBars.BarButtonItem Implements IMenuDetails.Menu
         Get
             Return frmMenu.mnuAddressMast
