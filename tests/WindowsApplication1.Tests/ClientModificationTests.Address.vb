@@ -75,9 +75,9 @@ Partial Public Class ClientModificationTests
     End Sub
 
     ''' <summary>Nominee Details opens frmNomineeDetails once its role is checked (db/138 names it; the seeded user
-    ''' holds it through DBA).</summary>
+    ''' holds it through DBA); its CDSL nominee's number of shares rules which nominees may be entered.</summary>
     <Fact>
-    Public Sub NomineeDetailsOpensOnItsRole()
+    Public Sub NomineeDetailsOpensAndItsSharesRuleTheNominees()
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
@@ -96,6 +96,22 @@ Partial Public Class ClientModificationTests
             Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
             Assert.True(shown.Count = 0, String.Join(" | ", shown))
             Assert.False(CType(part(menu, "mnuNomineeDetails"), DevExpress.XtraBars.BarItem).Enabled)
+
+            ' The CDSL nominee's number of shares: 0 with a second nominee named is refused and cleared; 0 alone
+            ' closes the second and third nominees' groups, another number opens them.
+            Dim shares = CType(part(screen, "ctxtcdslnomperofshares"), Control)
+            Dim validate = Function() LoginTests.Answering(Sub() shares.GetType().GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(shares, {New System.ComponentModel.CancelEventArgs()}))
+            CType(part(screen, "ctxtcdsl2ndnomfirstname"), Control).Text = "RAVI"
+            shares.Text = "0"
+            Assert.Equal({"Account Desk"}, validate())
+            Assert.Equal("", shares.Text)
+            CType(part(screen, "ctxtcdsl2ndnomfirstname"), Control).Text = ""
+            shares.Text = "0"
+            Assert.Empty(validate())
+            Assert.False(CType(part(screen, "grpcdsl2ndNomineedet"), DevExpress.XtraLayout.LayoutControlGroup).Enabled)
+            shares.Text = "2"
+            validate()
+            Assert.True(CType(part(screen, "grpcdsl2ndNomineedet"), DevExpress.XtraLayout.LayoutControlGroup).Enabled)
         Finally
             LoginTests.Answering(Sub()
                                      If screen IsNot Nothing Then screen.Dispose()
