@@ -14,3 +14,16 @@ CREATE TABLE trxfo.cpalc (catcode varchar(10), catname varchar(100), active varc
 INSERT INTO trxfo.cpalc (catcode, catname, active) VALUES
     ('01', 'INDIVIDUAL', 'Y'), ('02', 'PARTNERSHIP FIRM', 'Y'), ('03', 'HUF', 'Y'), ('04', 'PUBLIC AND PRIVATE COMPANIES', 'Y'),
     ('05', 'TRUST', 'Y'), ('06', 'NRI', 'N');
+
+-- A UCC file the exchange sent back, imported by the registration's Import: P_INS_INFULEARCHDTL keeps its login
+-- details, the user, the file's name and the day it was sent (the items in that order) and answers "99".
+CREATE TABLE zensatro.tblinfulearchdtl (clogindetails varchar(100), cloginname varchar(30), cfilename varchar(260),
+    csentlogin varchar(100), dentrydate timestamp DEFAULT now());
+CREATE PROCEDURE zensatro.p_ins_infulearchdtl(OUT oresult varchar, IN iclogindetails varchar, IN icloginname varchar,
+  IN icfilename varchar, IN icsentlogin varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  INSERT INTO zensatro.tblinfulearchdtl (clogindetails, cloginname, cfilename, csentlogin)
+  VALUES (iclogindetails, icloginname, icfilename, icsentlogin);
+  oresult := '99~UCC file recorded';
+END $$;

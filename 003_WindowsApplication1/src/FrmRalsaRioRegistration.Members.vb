@@ -329,7 +329,7 @@ Partial Public Class FrmRalsaRioRegistration
     Private pbComplianceToken As String = String.Empty
     Private pbComplianceUrls As String() = {String.Empty}
     Private UccDumpSubFolder As String = "LOCAL"
-    Private WebSerUccFileDumpPath As String = String.Empty
+    Private WebSerUccFileDumpPath As String = IO.Path.Combine(IO.Path.GetTempPath(), "UccDump") & IO.Path.DirectorySeparatorChar
     Private UCCFileDirectory As String = IO.Path.GetTempPath()
     Private CMDFOLDER As String = IO.Path.GetTempPath()
     Private LCMCXADDURL As String = String.Empty
@@ -575,8 +575,10 @@ Partial Public Class FrmRalsaRioRegistration
     Private Function FolderTransferToAdvantageFB(ByVal pcFolder As String, ByVal pcFileName As String) As Boolean
         Return UploadFiles(pcFolder, IO.Path.Combine(UCCFileDirectory, pcFileName))
     End Function
+    ''' <summary>Copies the file chosen in the folder into the server's UCC dump folder.</summary>
     Private Function FolderTransferToServerFB(ByVal pcFolder As String, ByVal pcFileName As String) As Boolean
-        Return UploadFiles(pcFolder, IO.Path.Combine(UCCFileDirectory, pcFileName))
+        IO.Directory.CreateDirectory(WebSerUccFileDumpPath)
+        Return UploadFiles(WebSerUccFileDumpPath, IO.Path.Combine(pcFolder, pcFileName))
     End Function
     ''' <summary>The exchange's upload service: an outside host that is not here, so it answers that nothing was sent.</summary>
     Private Function processupload(ByVal pcName As String, ByVal paItems As ArrayList, ByVal pcApiKey As String, ByVal pcToken As String, ByVal pcUrl As String, ByVal pnFlag As Integer) As String
@@ -588,8 +590,14 @@ Partial Public Class FrmRalsaRioRegistration
         pcMessage = CStr(LD_ExecProcedure(pcProcName, paParams, gcUserId, gcUserPass, gcDataString(0), pnFlag))
         Return LD_DataSet(paQueries, lcError)
     End Function
+    ''' <summary>Runs the procedure with the values in their order (after its reply, the first argument) and gives
+    ''' its reply.</summary>
     Private Function CallProcedureNotReturningDS(ByVal pcProcName As String, ByVal paParams As ArrayList, ByVal pcUser As String, ByVal pcCompany As String, ByVal pcCode As String, ByVal pnFlag As Integer) As String
-        Return CStr(LD_ExecProcedure(pcProcName, paParams, gcUserId, gcUserPass, gcDataString(0), pnFlag))
+        Dim laParams As New ArrayList From {"oresult¥O¥C¥"}
+        For lnIndex As Integer = 0 To paParams.Count - 1
+            laParams.Add("ic" & lnIndex & "¥I¥C¥" & CStr(paParams(lnIndex)))
+        Next
+        Return CStr(LD_ExecProcedure(pcProcName, laParams, gcUserId, gcUserPass, gcDataString(0), pnFlag))
     End Function
     ''' <summary>The rows (of a table or of a grid view) to the spreadsheet, as the report screens export them.</summary>
     Private Sub CreateExcel(ByVal poSource As Object, ByVal poOwner As Form, ByVal pbShow As Boolean, ByVal po1 As Object, ByVal po2 As Object, ByVal pb1 As Boolean, ByVal pb2 As Boolean, ByVal pb3 As Boolean)

@@ -39,6 +39,79 @@ Partial Public Class ClientModificationTests
         End Try
     End Sub
 
+    ''' <summary>Import: the UCC file the exchange sent back, picked in the screen's file window, goes into the server's
+    ''' UCC dump folder and is recorded (P_INS_INFULEARCHDTL, db/137) with the user and the file's name.</summary>
+    <Fact>
+    Public Sub UccRegistrationImportsTheExchangesFile()
+        Dim menu = InstLoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnulduccregistration", InstAny).GetValue(menu)
+        Dim name = "UCC_RESPONSE_" & Now.Ticks & ".txt"
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "h23e-ucc-" & Guid.NewGuid().ToString("N"))
+        Dim picked = IO.Path.Combine(folder, name)
+        Dim dumped = IO.Path.Combine(IO.Path.GetTempPath(), "UccDump", name)
+        Try
+            IO.Directory.CreateDirectory(folder)
+            IO.File.WriteAllText(picked, "UCC01|NSE|A" & vbLf)
+            LoginTests.Answering(Sub() button.PerformClick())
+            Dim f = menu.MdiChildren.Single(Function(x) x.GetType().Name = "FrmRalsaRioRegistration")
+            Dim bar As DevExpress.XtraBars.BarManager = UccField(f, "barMgrUcc")
+            ' The file window opens in the test's own folder, as a user goes to the folder of the exchange's file.
+            CType(f.GetType().GetField("FileDialog", InstAny).GetValue(f), OpenFileDialog).InitialDirectory = folder
+            Dim shown = UccPicking(picked, Sub() UccClick(bar, "BtnImport"))
+            Assert.Equal({"UCC file transferred"}, shown)
+            Assert.Equal("UCC01|NSE|A" & vbLf, IO.File.ReadAllText(dumped))
+            Dim g = InstProgram.GetType("WindowsApplication1.generalmodule")
+            Dim table = CType(InstProgram.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", InstAny).Invoke(Nothing,
+                {"SELECT cloginname FROM zensatro.tblinfulearchdtl WHERE cfilename = 'UCC file name: " & name & "'", g.GetField("gcUserId").GetValue(Nothing),
+                 g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), ""}), DataTable)
+            Assert.Equal("CCMADMIN", CStr(table.Rows.Cast(Of DataRow).Single()(0)).ToUpper())
+        Finally
+            For Each x In menu.MdiChildren
+                x.Dispose()
+            Next
+            button.Enabled = True
+            IO.Directory.Delete(folder, True)
+            If IO.File.Exists(dumped) Then IO.File.Delete(dumped)
+        End Try
+    End Sub
+
+    ''' <summary>Runs the action, picking the file in the file window it opens (typed into its name box, then Open,
+    ''' clicked after the tick) and closing each message box; gives the messages' texts.</summary>
+    Private Shared Function UccPicking(file As String, action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not LoginTests.StoppingThumbnails(x)).ToList()
+                                   Dim all = UccControls(f).ToList()
+                                   Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                   If name IsNot Nothing Then
+                                       name.Text = file
+                                       Dim open = all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open")
+                                       f.BeginInvoke(New MethodInvoker(AddressOf open.PerformClick))
+                                       Continue For
+                                   End If
+                                   shown.Add(CStr(f.GetType().GetField("msgbox_text", InstAny)?.GetValue(f)))
+                                   f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    Private Shared Iterator Function UccControls(c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each x In UccControls(child)
+                Yield x
+            Next
+        Next
+    End Function
+
     Private Shared Sub UccClick(bar As DevExpress.XtraBars.BarManager, name As String)
         bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = name).PerformClick()
         Application.DoEvents()
