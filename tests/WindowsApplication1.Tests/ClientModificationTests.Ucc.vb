@@ -29,7 +29,9 @@ Partial Public Class ClientModificationTests
             AddHandler tooltip.BeforeShow, Sub(s, e) tips.Add(e.ToolTip.Trim())
             Assert.Empty(LoginTests.Answering(Sub() UccClick(bar, "BtnRefresh")))
             Assert.Equal({"Please Select Firm Name"}, tips)
-            LoginTests.Answering(Sub() opened(0).Close())
+            ' Close asks first; Yes closes the screen and gives the menu item back.
+            Assert.Single(UccPicking(Nothing, Sub() UccClick(bar, "BtnClose")))
+            Assert.DoesNotContain(menu.MdiChildren, Function(f) f.GetType().Name = "FrmRalsaRioRegistration" AndAlso Not f.IsDisposed)
             Assert.True(button.Enabled)
         Finally
             For Each f In menu.MdiChildren
@@ -76,7 +78,7 @@ Partial Public Class ClientModificationTests
     End Sub
 
     ''' <summary>Runs the action, picking the file in the file window it opens (typed into its name box, then Open,
-    ''' clicked after the tick) and closing each message box; gives the messages' texts.</summary>
+    ''' clicked after the tick) and answering Yes to each message box (closing one that asks nothing); gives their texts.</summary>
     Private Shared Function UccPicking(file As String, action As Action) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
@@ -91,7 +93,8 @@ Partial Public Class ClientModificationTests
                                        Continue For
                                    End If
                                    shown.Add(CStr(f.GetType().GetField("msgbox_text", InstAny)?.GetValue(f)))
-                                   f.Close()
+                                   Dim yes = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                   If yes IsNot Nothing Then yes.PerformClick() Else f.Close()
                                Next
                            End Sub
         t.Start()
