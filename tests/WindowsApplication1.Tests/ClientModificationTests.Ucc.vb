@@ -42,10 +42,14 @@ Partial Public Class ClientModificationTests
     End Sub
 
     ''' <summary>Import: the UCC file the exchange sent back, picked in the screen's file window, goes into the server's
-    ''' UCC dump folder and is recorded (P_INS_INFULEARCHDTL, db/137) with the user and the file's name.</summary>
-    <Fact>
-    Public Sub UccRegistrationImportsTheExchangesFile()
-        Dim menu = InstLoggedInMenu()
+    ''' UCC dump folder and is recorded (P_INS_INFULEARCHDTL, db/137) with the user and the file's name; on a Branch
+    ''' login the procedure runs through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub UccRegistrationImportsTheExchangesFile(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu = InstLoggedInMenu(branch)
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnulduccregistration", InstAny).GetValue(menu)
         Dim name = "UCC_RESPONSE_" & Now.Ticks & ".txt"
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "h23e-ucc-" & Guid.NewGuid().ToString("N"))
@@ -74,6 +78,11 @@ Partial Public Class ClientModificationTests
             button.Enabled = True
             IO.Directory.Delete(folder, True)
             If IO.File.Exists(dumped) Then IO.File.Delete(dumped)
+            InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            If host IsNot Nothing Then
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                host.Dispose()
+            End If
         End Try
     End Sub
 
