@@ -6,7 +6,7 @@ Imports Xunit
 ' the screen's own tips. Needs the local database and an X display.
 Partial Public Class ClientModificationTests
 
-    ''' <summary>The menu item opens the screen once, as an MDI child with its toolbar, and closing gives the item back.</summary>
+    ''' <summary>The menu item opens the screen once, as an MDI child with its toolbar; Refresh with no firm shows its tip, Escape clears the criteria and Close gives the item back.</summary>
     <Fact>
     Public Sub UccRegistrationOpensFromItsMenuItem()
         Dim menu = InstLoggedInMenu()
@@ -29,6 +29,12 @@ Partial Public Class ClientModificationTests
             AddHandler tooltip.BeforeShow, Sub(s, e) tips.Add(e.ToolTip.Trim())
             Assert.Empty(LoginTests.Answering(Sub() UccClick(bar, "BtnRefresh")))
             Assert.Equal({"Please Select Firm Name"}, tips)
+            ' Escape asks first; Yes clears the criteria the user gave.
+            CType(UccField(opened(0), "ntxtBatchno"), Control).Text = "B0001"
+            CType(UccField(opened(0), "chkexportPAN"), DevExpress.XtraEditors.CheckEdit).Checked = True
+            Assert.Single(UccPicking(Nothing, Sub() opened(0).GetType().GetMethod("OnKeyDown", InstAny).Invoke(opened(0), {New KeyEventArgs(Keys.Escape)})))
+            Assert.Equal("", CType(UccField(opened(0), "ntxtBatchno"), Control).Text)
+            Assert.False(CType(UccField(opened(0), "chkexportPAN"), DevExpress.XtraEditors.CheckEdit).Checked)
             ' Close asks first; Yes closes the screen and gives the menu item back.
             Assert.Single(UccPicking(Nothing, Sub() UccClick(bar, "BtnClose")))
             Assert.DoesNotContain(menu.MdiChildren, Function(f) f.GetType().Name = "FrmRalsaRioRegistration" AndAlso Not f.IsDisposed)
