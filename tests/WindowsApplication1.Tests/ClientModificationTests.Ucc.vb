@@ -6,7 +6,7 @@ Imports Xunit
 ' the screen's own tips. Needs the local database and an X display.
 Partial Public Class ClientModificationTests
 
-    ''' <summary>The menu item opens the screen once, as an MDI child with its toolbar; Refresh with no firm shows its tip, Escape clears the criteria and Close gives the item back.</summary>
+    ''' <summary>The menu item opens the screen once, as an MDI child with its toolbar; Refresh with no firm shows its tip, Export with no client its message, Escape clears the criteria and Close gives the item back.</summary>
     <Fact>
     Public Sub UccRegistrationOpensFromItsMenuItem()
         Dim menu = InstLoggedInMenu()
@@ -29,6 +29,8 @@ Partial Public Class ClientModificationTests
             AddHandler tooltip.BeforeShow, Sub(s, e) tips.Add(e.ToolTip.Trim())
             Assert.Empty(LoginTests.Answering(Sub() UccClick(bar, "BtnRefresh")))
             Assert.Equal({"Please Select Firm Name"}, tips)
+            ' Export with no client listed: the screen's own message, and nothing is written.
+            Assert.Equal({"No record(s) for export"}, UccPicking(Nothing, Sub() UccClick(bar, "BtnExportcsv")))
             ' Escape asks first; Yes clears the criteria the user gave.
             CType(UccField(opened(0), "ntxtBatchno"), Control).Text = "B0001"
             CType(UccField(opened(0), "chkexportPAN"), DevExpress.XtraEditors.CheckEdit).Checked = True
