@@ -127,9 +127,12 @@ Partial Public Class ClmastModificationTests
             Assert.Contains("Request 13002 rejected", OtherMastersTests.Click(screen, "Save"))
             Assert.Equal("R", RequestStatus(13002))
             Assert.Equal("Signature differs", CStr(OtherMastersTests.Rows("select crejectremark from tblclupdaterequest where ntrannumber = 13002").Rows(0)(0)))
+            ' Clear forgets the client (the screen keeps it in shared fields); Exit asks and closes the screen.
+            OtherMastersTests.Click(screen, "clear")
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Click(screen, "Exit"))
+            Assert.True(screen.IsDisposed)
         Finally
-            ' Clear forgets the client (the screen keeps it in shared fields).
-            OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "clear").PerformClick())
+            If Not opened.Screen.IsDisposed Then OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "clear").PerformClick())
             OtherMastersTests.Leave(opened)
             DropClientRequests()
         End Try
