@@ -28,6 +28,19 @@ INSERT INTO ldbo.tblldrelationshiplookup (crelationshipdesc) VALUES ('Self'), ('
 ALTER TABLE zensatro.tblparameter ADD COLUMN IF NOT EXISTS cdefaultdummy varchar(4000);
 ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cmobilefamily varchar(4000),
     ADD COLUMN IF NOT EXISTS cemailfamily varchar(4000);
+-- What a branch's new request starts from: the client master's KRA, trade settings and stock specific rows of the
+-- client (its documents' master PAN, relationship and UCC services are columns of db/131's tblldcldocuments).
+ALTER TABLE zensatro.tblccmkracldetails ADD COLUMN IF NOT EXISTS cgendercode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cnationalitycode varchar(4000), ADD COLUMN IF NOT EXISTS cnationalityothers varchar(4000),
+    ADD COLUMN IF NOT EXISTS cmaritalstatuscode varchar(4000), ADD COLUMN IF NOT EXISTS coccupationcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS coccupationothers varchar(4000), ADD COLUMN IF NOT EXISTS cfatherorspouseprefix varchar(4000),
+    ADD COLUMN IF NOT EXISTS cfatherspouseflag varchar(4000), ADD COLUMN IF NOT EXISTS cfatherhusbandname varchar(4000);
+CREATE TABLE zensatro.tblldcltradessettings (ncommonclientnumber numeric, neconfirmation numeric);
+ALTER TABLE zensatro.tblcldetails ADD COLUMN IF NOT EXISTS cgstno varchar(4000),
+    ADD COLUMN IF NOT EXISTS cservicestate varchar(4000), ADD COLUMN IF NOT EXISTS cnameasperpan varchar(4000);
+ALTER TABLE zensatro.tblstockspecific ADD COLUMN IF NOT EXISTS ckafflag varchar(4000),
+    ADD COLUMN IF NOT EXISTS ckrastatus varchar(4000), ADD COLUMN IF NOT EXISTS dkradate date;
+ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cfamilyflag varchar(1);
 ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS cassigneddummyrecord varchar(4000),
     ADD COLUMN IF NOT EXISTS ccommonbranchcode varchar(4000),
     ADD COLUMN IF NOT EXISTS cmothersmaidenname varchar(4000);
@@ -228,6 +241,11 @@ BEGIN
   oresult := '99~Request ' || intrannumber || ' ' || req;
 END $$;
 
+-- Oracle's DECODE of a text to five numbers and a default (the family relation's number, as the client's contact shows it).
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 integer, s2 anyelement, r2 integer,
+    s3 anyelement, r3 integer, s4 anyelement, r4 integer, s5 anyelement, r5 integer, otherwise integer) RETURNS integer
+LANGUAGE sql IMMUTABLE AS $$ SELECT CASE expr WHEN s1 THEN r1 WHEN s2 THEN r2 WHEN s3 THEN r3 WHEN s4 THEN r4
+    WHEN s5 THEN r5 ELSE otherwise END $$;
 -- Oracle's DECODE with eleven and twelve search/result pairs and a default (the screen's request status names).
 CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text,
     s3 anyelement, r3 text, s4 anyelement, r4 text, s5 anyelement, r5 text, s6 anyelement, r6 text,

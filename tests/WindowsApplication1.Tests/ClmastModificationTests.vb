@@ -196,4 +196,59 @@ Partial Public Class ClmastModificationTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>
+    ''' On a Branch login New and Browse find a client whose inward form asks for a contact change; with its mobile number
+    ''' changed and the form's scan uploaded, Save (Punch) sends the files and the zipped scan by FTP and SP_PROFILEUPDATE,
+    ''' through the service's host, files the client's new request: punched, its contact change and its changes entry.
+    ''' </summary>
+    <Fact(Skip:="Waits for db/131's tblldcldocuments to hold the client documents' cmasterpancode, cmasterpanrelationship and cuccservicerequired, which the screen reads")>
+    Public Sub BranchPunchFilesANewContactChangeRequest()
+        Dim scan = IO.Path.Combine(IO.Path.GetTempPath(), "CM13001FORM.JPG")
+        Using image As New Drawing.Bitmap(8, 8)
+            image.Save(scan, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Using host = BranchLoginTests.StartedHost(), ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification", branch:=True)
+                SeedClientRequests()
+                PcrExecute("delete from tblclupdate where ncommonclientnumber = 13001")
+                PcrExecute("delete from tblclupdaterequest where ncommonclientnumber = 13001")
+                PcrExecute("insert into tblclientinward (cclientcode, nserialno, cdoctype, cmodtype, cclientstatus) values ('CM13001', 13003, 9, '4', 'I')")
+                PcrExecute("insert into tblccmkracldetails (ncommonclientnumber, nholder) values (13001, 1)")
+                PcrExecute("update tblldcldetails set cfamilyflag = 'Y', cmobilefamily = 'Self', cemailfamily = 'Self' where ncommonclientnumber = 13001")
+                Dim screen = opened.Screen
+                OtherMastersTests.Click(screen, "New")
+                Assert.Equal({"Browse : Client Details Modification Branch"}, OtherMastersTests.Click(screen, "Browse", pick:="13001"))
+                Assert.True(CType(OtherMastersTests.Member(screen, "chkContactDetails"), DevExpress.XtraEditors.CheckEdit).Checked)
+                Dim contact = screen.GetType().GetField("loUsrcontactDetails").GetValue(screen)
+                Dim mobile = CType(contact.GetType().GetProperty("ctxtMobile", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(contact), DevExpress.XtraEditors.TextEdit)
+                mobile.Text = "9000013444"
+                Assert.Empty(OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(mobile, {New System.ComponentModel.CancelEventArgs()})))
+                Dim upload = CType(OtherMastersTests.Member(screen, "btnLoadDoc"), DevExpress.XtraEditors.ButtonEdit)
+                OtherMastersTests.Doing(Sub() screen.GetType().GetMethod("btnLoadDoc_ButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(screen, {upload, New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(upload.Properties.Buttons(0))}), file:=scan)
+                Dim shown = OtherMastersTests.Click(screen, "Save")
+                Dim request = OtherMastersTests.Rows("select ntrannumber, cstatusflag, nserialno from tblclupdate where ncommonclientnumber = 13001").Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({" Do You Want To Save ?   ", "Request " & CStr(request(0)) & " saved for client CM13001"}, shown)
+                Assert.Equal({"A", "13003"}, {CStr(request(1)), CStr(request(2))})
+                Assert.Equal(4, CInt(OtherMastersTests.Rows("select nreqtype from tblclupdaterequest where ntrannumber = " & CStr(request(0))).Rows(0)(0)))
+                Assert.Equal("9000013444", CStr(OtherMastersTests.Rows("select cnewvalue from tblpcrchangedetails where ntrannumber = " & CStr(request(0)) & " and cfieldname = 'Mobile Number'").Rows(0)(0)))
+                Assert.Contains(ftp.Received, Function(f) f.EndsWith(".zip"))
+            Finally
+                If opened.Screen IsNot Nothing Then
+                    DropClientRequests()
+                    PcrExecute("delete from tblclientinward where cclientcode = 'CM13001'")
+                    PcrExecute("delete from tblccmkracldetails where ncommonclientnumber = 13001")
+                End If
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then
+                    OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "Clear").PerformClick())
+                    OtherMastersTests.Leave(opened)
+                End If
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                IO.File.Delete(scan)
+            End Try
+        End Using
+    End Sub
 End Class
