@@ -69,7 +69,8 @@ Partial Public Class frmclmastinst
     End Sub
 
     ' The toolbar's items (LD_ToolBar reads "&Caption$image") and the texts of its combo boxes, which no file holds;
-    ' the caption that stays off until Edit (toolno5) and the one a verifying user keeps (toolno6).
+    ' the caption that stays off when it opens (toolno5: the export of a saved client) and the one a verifying user
+    ' keeps (toolno6).
     Private NotInheritable Class ContextSensitiveHelpText_Scope
         Public Const frmCLMast_ToolbarItems As String = "&New$0"
         Public Const frmCLMast_ToolbarItems_text1 As String = "&Save$2"
@@ -78,7 +79,7 @@ Partial Public Class frmclmastinst
         Public Const frmCLMast_ToolbarItems_text4 As String = "&Find$6"
         Public Const frmCLMast_ToolbarItems_text5 As String = "E&xport$3"
         Public Const frmCLMast_ToolbarItems_text6 As String = "&Close$4"
-        Public Const frmCLMast_brMainMenu_toolno5 As String = "&Save"
+        Public Const frmCLMast_brMainMenu_toolno5 As String = "E&xport"
         Public Const frmCLMast_brMainMenu_toolno6 As String = "&Close"
         Public Const frmCLMast_CmbIrdaType_ln1 As String = "", frmCLMast_CmbIrdaType_ln2 As String = "", frmCLMast_CmbIrdaType_ln3 As String = "", frmCLMast_CmbIrdaType_ln4 As String = ""
         Public Const frmCLMast_cCboStClock_ln5 As String = "", frmCLMast_cCboStClock_ln6 As String = ""
@@ -175,6 +176,37 @@ Partial Public Class frmclmastinst
             Return LdSession
         End Get
     End Property
+
+    ' The messages and captions the Save, Edit and New show, the registry key of the L&D folder and the action
+    ' states the Save sends, which no file holds.
+    Private NotInheritable Class CCMMsgConstants
+        Public Const CCMMsgQuestionCaption As String = "", CCMMsgCaption As String = ""
+        Public Const CCMMsgAlert As String = "Please enter the client code."
+        Public Const CCMNOGROUPFOUND As String = "No group is found for the client."
+        Public Const CCMMsgLeftUpClientStatus As String = "The client's status does not allow saving."
+        Public Const CCMMsgLeftUpClientStatusEdit As String = "The client's status does not allow editing."
+        Public Const CCMMsgNSDLClientAddingSPlAlerts As String = "The client is under a caution status."
+        Public Const CCMMsgExistingCollClient As String = "The client is an existing collateral client."
+        Public Const SaveChanges As String = "Save the changes?"
+        Public Const CCMMsgAddNew As String = "Close this entry for a new one?"
+    End Class
+    Private NotInheritable Class CCMRegConstants
+        Public Const CCMRegLD As String = "LD"
+    End Class
+    Private NotInheritable Class CCMActionStatus
+        Public Const CCMNOAction As String = "N", CCMEdit As String = "E"
+    End Class
+
+    ' The program's folder for the registry key the Save and Edit ask for first: the one it runs from.
+    Private Function GetCcmPath(ByVal lcKey As String, ByRef lcFolder As String) As Boolean
+        lcFolder = Application.StartupPath
+        Return True
+    End Function
+
+    ' The Save's, Edit's and Find's error report: the program's own.
+    Private Sub CCMMsgBoxShow(ByVal ex As Exception, ByVal frm As Object)
+        ReportMembers.ErrorHandler(ex, frm)
+    End Sub
 
     ' The user who is logged in, under the name the Load's status query passes.
     Private ReadOnly Property gsUserId As String
@@ -408,9 +440,6 @@ Partial Public Class frmclmastinst
     Private Function CCMEventLOGUI(ParamArray args As Object()) As Object
         Return Nothing
     End Function
-    Private Function CCMMsgBoxShow(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
     Private Function checkgridcontrolvalues(ParamArray args As Object()) As Object
         Return Nothing
     End Function
@@ -463,9 +492,6 @@ Partial Public Class frmclmastinst
         Return Nothing
     End Function
     Private Function gcRestServerList(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
-    Private Function GetCcmPath(ParamArray args As Object()) As Object
         Return Nothing
     End Function
     Private Function GetExportFileCode(ParamArray args As Object()) As Object
@@ -606,9 +632,6 @@ Partial Public Class frmclmastinst
     Private BrokerageType As Object
     Private C_CONSTANT As Object
     Private CCLIENTCODE_TAG As Object
-    Private CCMActionStatus As Object
-    Private CCMMsgConstants As Object
-    Private CCMRegConstants As Object
     Private CFETCHDATAFRMNDB As Object
     Private clogin As Object
     Private clsDBUtils As Object

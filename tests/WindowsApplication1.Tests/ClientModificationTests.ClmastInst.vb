@@ -4,9 +4,9 @@ Imports Xunit
 ' The institutional client master (frmclmastinst) as frmMenu opens it for the seeded user after the HO login.
 Partial Public Class ClientModificationTests
 
-    ''' <summary>Institutional Client Master opens frmclmastinst with its toolbar and disables its menu item.</summary>
-    <Fact>
-    Public Sub InstitutionalClientMasterOpensFromItsMenuItem()
+    ''' <summary>Logs in, opens Institutional Client Master from its menu item and hands the screen and whether the
+    ''' menu item stayed enabled to the test's steps; closes both after.</summary>
+    Private Shared Sub WithInstitutionalClientMaster(steps As Action(Of Form, Boolean))
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
@@ -25,15 +25,48 @@ Partial Public Class ClientModificationTests
                                              End Sub)
             Assert.True(opened IsNot Nothing AndAlso opened.Visible, String.Join(" | ", shown))
             Assert.Empty(shown)
-            Assert.Equal("frmclmastinst", opened.GetType().Name)
-            Assert.False(itemEnabled)
-            Dim bars = CType(opened.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(opened), DevExpress.XtraBars.BarManager)
-            Assert.Equal({"New", "Save", "Edit", "Browse", "Find", "Export", "Close"}, bars.Items.Cast(Of DevExpress.XtraBars.BarItem).Select(Function(i) i.Name).ToArray())
+            steps(opened, itemEnabled)
         Finally
             LoginTests.Answering(Sub()
                                      If opened IsNot Nothing Then opened.Dispose()
                                      menu.Dispose()
                                  End Sub)
         End Try
+    End Sub
+
+    Private Shared Function ToolbarOf(screen As Form) As DevExpress.XtraBars.BarManager
+        Return CType(screen.GetType().GetField("_brMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), DevExpress.XtraBars.BarManager)
+    End Function
+
+    ''' <summary>Institutional Client Master opens frmclmastinst with its toolbar and its firm list, and disables its
+    ''' menu item.</summary>
+    <Fact>
+    Public Sub InstitutionalClientMasterOpensFromItsMenuItem()
+        WithInstitutionalClientMaster(
+            Sub(screen, itemEnabled)
+                Assert.Equal("frmclmastinst", screen.GetType().Name)
+                Assert.False(itemEnabled)
+                Assert.Equal({"New", "Save", "Edit", "Browse", "Find", "Export", "Close"}, ToolbarOf(screen).Items.Cast(Of DevExpress.XtraBars.BarItem).Select(Function(i) i.Name).ToArray())
+                Dim firms = CType(screen.GetType().GetProperty("leldfirmname", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), DevExpress.XtraEditors.LookUpEdit)
+                Assert.NotNull(firms.Properties.DataSource)
+            End Sub)
+    End Sub
+
+    ''' <summary>Save asks for a client code first (the screen's own message); with one, it stops
+    ''' at the client's status check, whose query comes from the hidden string table (its stamp alone reaches the
+    ''' database, which refuses it), with its no-group message and without asking to save.</summary>
+    <Fact>
+    Public Sub InstitutionalClientMasterSaveStopsOnItsHiddenStatusQuery()
+        WithInstitutionalClientMaster(
+            Sub(screen, itemEnabled)
+                Dim save = ToolbarOf(screen).Items.Cast(Of DevExpress.XtraBars.BarItem).Single(Function(i) i.Name = "Save")
+                Dim code = CType(screen.GetType().GetProperty("ctxtClientCode", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), DevExpress.XtraEditors.TextEdit)
+                Assert.True(save.Enabled)
+                Dim shown = LoginTests.Answering(Sub() save.PerformClick())
+                Assert.Equal({"Institutional Client Master"}, shown.ToArray())
+                code.Text = "INSTM1"
+                shown = LoginTests.Answering(Sub() save.PerformClick())
+                Assert.Single(shown.Where(Function(caption) caption = "Institutional Client Master"))
+            End Sub)
     End Sub
 End Class
