@@ -208,6 +208,26 @@ Partial Public Class frmclmastinst
         ReportMembers.ErrorHandler(ex, frm)
     End Sub
 
+    ' The client master's SQL builder the Browse and fetch call, and the object the Save hands its procedure call
+    ' (clsDBAccess.StoredProcedure): the program's clsMasterother.
+    Private ReadOnly Property objClientMast As TORVEDOR.clsMasterother
+        Get
+            Return objmasteroth
+        End Get
+    End Property
+    ' The branch setups the Browse tells apart: all branches in one database, or one.
+    Private NotInheritable Class ComBranchType
+        Public Const ALL As String = "ALL"
+    End Class
+    ' The database setups the Find tells apart: the shared default one, or the program's own.
+    Private NotInheritable Class SD_GROUP_DB_Constants
+        Public Const Default_SharedDB As String = "SHARED"
+    End Class
+    ' The Load's, Browse's and fetch's error report: the program's own.
+    Private Sub gfncErrorDetail(ByVal ex As Exception, ByVal frm As Object)
+        ReportMembers.ErrorHandler(ex, frm)
+    End Sub
+
     ' The user who is logged in, under the name the Load's status query passes.
     Private ReadOnly Property gsUserId As String
         Get
@@ -393,7 +413,6 @@ Partial Public Class frmclmastinst
     Private myLvClientDefinition As Object
     Private nbaccountid As Object
     Private nCopyclientaccid As Object
-    Private OBJCLIENTMAST As Object
     Private oBracodePrnt As Object
     Private openIndividual As Object
     Private pbFlagCopyclient As Object
@@ -510,9 +529,6 @@ Partial Public Class frmclmastinst
         Return Nothing
     End Function
     Private Function gfncComClnoFilter(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
-    Private Function gfncErrorDetail(ParamArray args As Object()) As Object
         Return Nothing
     End Function
     Private Function gfncEvMastMode(ParamArray args As Object()) As Object
@@ -638,7 +654,6 @@ Partial Public Class frmclmastinst
     Private clsError As Object
     Private clsGeneral As Object
     Private ClsMode As Object
-    Private ComBranchType As Object
     Private constQryColumnField As Object
     Private Database As Object
     Private DatabaseMode As Object
@@ -659,7 +674,6 @@ Partial Public Class frmclmastinst
     Private RepositorychkTurnoverbuyer As Object
     Private RepositoryTextEdit As Object
     Private RepositoryTextEdit2 As Object
-    Private SD_GROUP_DB_Constants As Object
     Private SegmentGrid As Object
     Private ServiceCentric As Object
     Private sqlConnectClass As Object

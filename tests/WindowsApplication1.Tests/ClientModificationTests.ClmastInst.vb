@@ -69,4 +69,22 @@ Partial Public Class ClientModificationTests
                 Assert.Single(shown.Where(Function(caption) caption = "Institutional Client Master"))
             End Sub)
     End Sub
+
+    ''' <summary>Find opens the client search window and Browse the client list, both over queries from the hidden
+    ''' string table (the list's query reaches the database as its stamp alone, which it refuses); closed with no
+    ''' client chosen, neither fetches one.</summary>
+    <Fact>
+    Public Sub InstitutionalClientMasterFindAndBrowseOpenTheirListsOverHiddenQueries()
+        WithInstitutionalClientMaster(
+            Sub(screen, itemEnabled)
+                Dim items = ToolbarOf(screen).Items.Cast(Of DevExpress.XtraBars.BarItem)
+                Dim code = CType(screen.GetType().GetProperty("ctxtClientCode", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), DevExpress.XtraEditors.TextEdit)
+                Dim shown = LoginTests.Answering(Sub() items.Single(Function(i) i.Name = "Find").PerformClick())
+                Assert.Single(shown)
+                Assert.DoesNotContain(shown, Function(caption) caption.Contains("Application Error"))
+                shown = LoginTests.Answering(Sub() items.Single(Function(i) i.Name = "Browse").PerformClick())
+                Assert.Contains(shown, Function(caption) caption.Contains("Application Error"))
+                Assert.Equal("", code.Text)
+            End Sub)
+    End Sub
 End Class
