@@ -262,6 +262,10 @@ Partial Public Class frmclmastinst
         End Function
     End Class
 
+    ' The other programs' settings, connection names, field-name constants and helpers the pieces name and no file
+    ' declares, on the paths that stop on hidden SQL or another program's engine (the export, the fetch, the address,
+    ' PIN, branch and dummy client checks, the grids' brokerage rules): each setting holds nothing until the code
+    ' sets it, each helper gives nothing back.
     Private _branchcode As Object
     Private _ccmModuleSelection As Object
     Private _clientLevel As Object
@@ -716,8 +720,9 @@ Partial Public Class frmclmastinst
         End Sub
     End Class
 
-    ' The data access the Save, Edit and Find call: a query's rows, and a procedure called with the "NAME:value"
-    ' parameters the Save lists; both through the program's own LD_DataTable/LD_Execute.
+    ' The data access the Save and Edit call: a query's rows through the program's own LD_DataTable, and the Save's
+    ' write, another program's procedure engine (its procedure and parameter names no file declares), which answers
+    ' with no status: the Save stops before it, at its client-status query, which is hidden.
     Private NotInheritable Class clsDBAccess
         Public Shared Function GetValues(ByVal lcSql As String, ByVal lcConnection As Object, ByVal lcType As Object, ByVal lcUser As Object, ByRef lcWhere As String, ByVal loConnection As Object) As DataTable
             Dim lcErr As String = ""
