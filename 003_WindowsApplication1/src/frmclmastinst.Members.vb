@@ -228,6 +228,46 @@ Partial Public Class frmclmastinst
         ReportMembers.ErrorHandler(ex, frm)
     End Sub
 
+    ' The export to text files (Export): the folder setting it names, the folder it writes to (under the program's
+    ' own), the field separator of its lines, the check that a file it wrote is there, and its error report.
+    Private NotInheritable Class globalconstants
+        Public Const Txt_Export_Client_Path As String = "InstClientExport"
+    End Class
+    Private _InstDatafilespath As String = ""
+    Private Const Mychar As String = "|"
+    Private Function WorkOn_PathSettings(ByVal lcPath As String) As Boolean
+        _InstDatafilespath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, lcPath) & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(_InstDatafilespath)
+        Return True
+    End Function
+    Private Function FileExists(ByVal lcFolder As String, ByVal lcFile As String) As Boolean
+        Return IO.File.Exists(lcFolder & lcFile)
+    End Function
+    ' The brokerage grids' check before their files are written: the grid's rows are there to write.
+    Private Function checkgridcontrolvalues(ByVal loGrid As DevExpress.XtraGrid.Views.Grid.GridView) As Boolean
+        Return loGrid IsNot Nothing
+    End Function
+    Private Sub ShowErrorDialog(ByVal ex As Exception, ByVal frm As Object)
+        ReportMembers.ErrorHandler(ex, frm)
+    End Sub
+    ' The export's queries under another program's service names: the program's clsMasterother builds them and
+    ' LD_DataTable runs them; the processing of the written files into the database (ProcessData) is that program's
+    ' engine, which answers with no status.
+    Private ReadOnly Property _clientBaseServices As TORVEDOR.clsMasterother
+        Get
+            Return objmasteroth
+        End Get
+    End Property
+    Private NotInheritable Class _CcmdataFunctions
+        Public Shared Function GetData(ByVal lcSql As String, ByVal lcParams As Object, ByVal lcIp As Object, ByVal lcUser As Object, ByRef lcErr As String, ByVal lcBranch As Object) As DataTable
+            If String.IsNullOrEmpty(lcSql) Then Return Nothing
+            Return LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcErr)
+        End Function
+        Public Shared Function ProcessData(ByVal lcRequest As String, ByVal loParams As ArrayList, ByVal lcParamXml As Object, ByVal lcIp As Object, ByVal lcUser As Object, ByVal lnMode As Integer) As String
+            Return ""
+        End Function
+    End Class
+
     ' The user who is logged in, under the name the Load's status query passes.
     Private ReadOnly Property gsUserId As String
         Get
@@ -271,7 +311,6 @@ Partial Public Class frmclmastinst
     Private _clientLevel As Object
     Private _gClientcode As Object
     Private _GProd_name1 As Object
-    Private _InstDatafilespath As Object
     Private _paramxmlstr As Object
     Private _userIp As Object
     Private ACDBTAG As Object
@@ -413,7 +452,6 @@ Partial Public Class frmclmastinst
     Private mEditMode As Object
     Private mQryString As Object
     Private mreqcode As Object
-    Private Mychar As Object
     Private myLvClientDefinition As Object
     Private nbaccountid As Object
     Private nCopyclientaccid As Object
@@ -463,9 +501,6 @@ Partial Public Class frmclmastinst
     Private Function CCMEventLOGUI(ParamArray args As Object()) As Object
         Return Nothing
     End Function
-    Private Function checkgridcontrolvalues(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
     Private Function clientqueryclick(ParamArray args As Object()) As Object
         Return Nothing
     End Function
@@ -485,9 +520,6 @@ Partial Public Class frmclmastinst
         Return Nothing
     End Function
     Private Function errlog(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
-    Private Function FileExists(ParamArray args As Object()) As Object
         Return Nothing
     End Function
     Private Function filldata(ParamArray args As Object()) As Object
@@ -631,24 +663,16 @@ Partial Public Class frmclmastinst
     Private Function Showbankfiranceinfo(ParamArray args As Object()) As Object
         Return Nothing
     End Function
-    Private Function ShowErrorDialog(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
     Private Function ShowNseinfo(ParamArray args As Object()) As Object
         Return Nothing
     End Function
     Private Function Username(ParamArray args As Object()) As Object
         Return Nothing
     End Function
-    Private Function WorkOn_PathSettings(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
     Private Function WriteToLog(ParamArray args As Object()) As Object
         Return Nothing
     End Function
-    Private _CcmdataFunctions As Object
     Private _ccmDematModuleSelectionEnum As Object
-    Private _clientBaseServices As Object
     Private BrokerageType As Object
     Private C_CONSTANT As Object
     Private CCLIENTCODE_TAG As Object
@@ -665,7 +689,6 @@ Partial Public Class frmclmastinst
     Private ExtraGrid As Object
     Private FrmCheckpan As Object
     Private gCon As Object
-    Private globalconstants As Object
     Private objClientMastQuery As Object
     Private objDBRecord As Object
     Private objToolBar As Object

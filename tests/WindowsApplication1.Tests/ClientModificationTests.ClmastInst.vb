@@ -87,4 +87,33 @@ Partial Public Class ClientModificationTests
                 Assert.Equal("", code.Text)
             End Sub)
     End Sub
+
+    ''' <summary>After Edit (which turns the export on), Export writes the client's files from the fields and lookups
+    ''' entered: the master file holds one line of "|"-separated fields closed by its "<##>" marker, the exchange file
+    ''' is beside it.</summary>
+    <Fact>
+    Public Sub InstitutionalClientMasterExportsTheClientEntered()
+        WithInstitutionalClientMaster(
+            Sub(screen, itemEnabled)
+                Dim field = Function(name As String) screen.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen)
+                Dim items = ToolbarOf(screen).Items.Cast(Of DevExpress.XtraBars.BarItem)
+                Dim export = items.Single(Function(i) i.Name = "Export")
+                Assert.False(export.Enabled)
+                LoginTests.Answering(Sub() items.Single(Function(i) i.Name = "Edit").PerformClick())
+                Assert.True(export.Enabled)
+                CType(field("ctxtClientCode"), DevExpress.XtraEditors.TextEdit).Text = "INSTM1"
+                CType(field("ctxtldClientname"), DevExpress.XtraEditors.TextEdit).Text = "INSTITUTION M ONE"
+                For Each choice In {"leldfirmname=1", "leGenprefix=M/S", "leGencorrestate=MAHARASHTRA", "leGenpermstate=MAHARASHTRA", "leGencorrecountry=INDIA", "leGenpermcountry=INDIA", "leservicestate=MAHARASHTRA", "lelduccclientcategory=CORPORATE"}
+                    CType(field(choice.Split("="c)(0)), DevExpress.XtraEditors.LookUpEdit).EditValue = choice.Split("="c)(1)
+                Next
+                Dim folder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "InstClientExport")
+                Dim master = IO.Path.Combine(folder, "CLMST" & Format(Now, "ddMMyyyy"))
+                If IO.File.Exists(master) Then IO.File.Delete(master)
+                LoginTests.Answering(Sub() export.PerformClick())
+                Dim lines = IO.File.ReadAllLines(master)
+                Assert.StartsWith("INSTM1|INSTITUTION M ONE|", lines(0))
+                Assert.Equal("<##>", lines(1))
+                Assert.True(IO.File.Exists(IO.Path.Combine(folder, "CLINF" & Format(Now, "ddMMyyyy"))))
+            End Sub)
+    End Sub
 End Class
