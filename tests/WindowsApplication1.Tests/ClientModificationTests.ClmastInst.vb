@@ -88,8 +88,8 @@ Partial Public Class ClientModificationTests
             End Sub)
     End Sub
 
-    ''' <summary>After Edit (which turns the export on), Export writes the client's files from the fields and lookups
-    ''' entered: the master file holds one line of "|"-separated fields closed by its "<##>" marker, the exchange file
+    ''' <summary>After Edit (which turns the export on), the client code entered is copied to the L&amp;D own code as the
+    ''' user leaves it, and Export writes the client's files from the fields and lookups entered: the master file holds one line of "|"-separated fields closed by its "<##>" marker, the exchange file
     ''' is beside it.</summary>
     <Fact>
     Public Sub InstitutionalClientMasterExportsTheClientEntered()
@@ -101,8 +101,12 @@ Partial Public Class ClientModificationTests
                 Assert.False(export.Enabled)
                 LoginTests.Answering(Sub() items.Single(Function(i) i.Name = "Edit").PerformClick())
                 Assert.True(export.Enabled)
-                CType(field("ctxtClientCode"), DevExpress.XtraEditors.TextEdit).Text = "INSTM1"
-                CType(field("ctxtldClientname"), DevExpress.XtraEditors.TextEdit).Text = "INSTITUTION M ONE"
+                Dim code = CType(field("ctxtClientCode"), DevExpress.XtraEditors.TextEdit), clientName = CType(field("ctxtldClientname"), DevExpress.XtraEditors.TextEdit)
+                code.Focus()
+                code.Text = "INSTM1"
+                clientName.Focus()
+                clientName.Text = "INSTITUTION M ONE"
+                Assert.Equal("INSTM1", CType(field("Ctxtdisplayowncode"), DevExpress.XtraEditors.TextEdit).Text)
                 For Each choice In {"leldfirmname=1", "leGenprefix=M/S", "leGencorrestate=MAHARASHTRA", "leGenpermstate=MAHARASHTRA", "leGencorrecountry=INDIA", "leGenpermcountry=INDIA", "leservicestate=MAHARASHTRA", "lelduccclientcategory=CORPORATE"}
                     CType(field(choice.Split("="c)(0)), DevExpress.XtraEditors.LookUpEdit).EditValue = choice.Split("="c)(1)
                 Next
