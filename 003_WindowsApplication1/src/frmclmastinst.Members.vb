@@ -52,6 +52,7 @@ Partial Public Class frmclmastinst
         Me.ResumeLayout(False)
         ObjLd = ld
         p_objCommon = ld
+        mfunctions = ld
         ToolBar = ldToolbar
         p_objToolBars = ldToolbar
         objclGetEntries = objutil
