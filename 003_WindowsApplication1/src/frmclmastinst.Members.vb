@@ -52,6 +52,7 @@ Partial Public Class frmclmastinst
         Me.ResumeLayout(False)
         ObjLd = ld
         p_objCommon = ld
+        mfunctions = ld
         ToolBar = ldToolbar
         p_objToolBars = ldToolbar
         objclGetEntries = objutil
@@ -69,7 +70,8 @@ Partial Public Class frmclmastinst
     End Sub
 
     ' The toolbar's items (LD_ToolBar reads "&Caption$image") and the texts of its combo boxes, which no file holds;
-    ' the caption that stays off until Edit (toolno5) and the one a verifying user keeps (toolno6).
+    ' the caption that stays off when it opens (toolno5: the export of a saved client) and the one a verifying user
+    ' keeps (toolno6).
     Private NotInheritable Class ContextSensitiveHelpText_Scope
         Public Const frmCLMast_ToolbarItems As String = "&New$0"
         Public Const frmCLMast_ToolbarItems_text1 As String = "&Save$2"
@@ -78,7 +80,7 @@ Partial Public Class frmclmastinst
         Public Const frmCLMast_ToolbarItems_text4 As String = "&Find$6"
         Public Const frmCLMast_ToolbarItems_text5 As String = "E&xport$3"
         Public Const frmCLMast_ToolbarItems_text6 As String = "&Close$4"
-        Public Const frmCLMast_brMainMenu_toolno5 As String = "&Save"
+        Public Const frmCLMast_brMainMenu_toolno5 As String = "E&xport"
         Public Const frmCLMast_brMainMenu_toolno6 As String = "&Close"
         Public Const frmCLMast_CmbIrdaType_ln1 As String = "", frmCLMast_CmbIrdaType_ln2 As String = "", frmCLMast_CmbIrdaType_ln3 As String = "", frmCLMast_CmbIrdaType_ln4 As String = ""
         Public Const frmCLMast_cCboStClock_ln5 As String = "", frmCLMast_cCboStClock_ln6 As String = ""
@@ -176,6 +178,97 @@ Partial Public Class frmclmastinst
         End Get
     End Property
 
+    ' The messages and captions the Save, Edit and New show, the registry key of the L&D folder and the action
+    ' states the Save sends, which no file holds.
+    Private NotInheritable Class CCMMsgConstants
+        Public Const CCMMsgQuestionCaption As String = "", CCMMsgCaption As String = ""
+        Public Const CCMMsgAlert As String = "Please enter the client code."
+        Public Const CCMNOGROUPFOUND As String = "No group is found for the client."
+        Public Const CCMMsgLeftUpClientStatus As String = "The client's status does not allow saving."
+        Public Const CCMMsgLeftUpClientStatusEdit As String = "The client's status does not allow editing."
+        Public Const CCMMsgNSDLClientAddingSPlAlerts As String = "The client is under a caution status."
+        Public Const CCMMsgExistingCollClient As String = "The client is an existing collateral client."
+        Public Const SaveChanges As String = "Save the changes?"
+        Public Const CCMMsgAddNew As String = "Close this entry for a new one?"
+    End Class
+    Private NotInheritable Class CCMRegConstants
+        Public Const CCMRegLD As String = "LD"
+    End Class
+    Private NotInheritable Class CCMActionStatus
+        Public Const CCMNOAction As String = "N", CCMEdit As String = "E"
+    End Class
+
+    ' The program's folder for the registry key the Save and Edit ask for first: the one it runs from.
+    Private Function GetCcmPath(ByVal lcKey As String, ByRef lcFolder As String) As Boolean
+        lcFolder = Application.StartupPath
+        Return True
+    End Function
+
+    ' The Save's, Edit's and Find's error report: the program's own.
+    Private Sub CCMMsgBoxShow(ByVal ex As Exception, ByVal frm As Object)
+        ReportMembers.ErrorHandler(ex, frm)
+    End Sub
+
+    ' The client master's SQL builder the Browse and fetch call, and the object the Save hands its procedure call
+    ' (clsDBAccess.StoredProcedure): the program's clsMasterother.
+    Private ReadOnly Property objClientMast As TORVEDOR.clsMasterother
+        Get
+            Return objmasteroth
+        End Get
+    End Property
+    ' The branch setups the Browse tells apart: all branches in one database, or one.
+    Private NotInheritable Class ComBranchType
+        Public Const ALL As String = "ALL"
+    End Class
+    ' The database setups the Find tells apart: the shared default one, or the program's own.
+    Private NotInheritable Class SD_GROUP_DB_Constants
+        Public Const Default_SharedDB As String = "SHARED"
+    End Class
+    ' The Load's, Browse's and fetch's error report: the program's own.
+    Private Sub gfncErrorDetail(ByVal ex As Exception, ByVal frm As Object)
+        ReportMembers.ErrorHandler(ex, frm)
+    End Sub
+
+    ' The export to text files (Export): the folder setting it names, the folder it writes to (under the program's
+    ' own), the field separator of its lines, the check that a file it wrote is there, and its error report.
+    Private NotInheritable Class globalconstants
+        Public Const Txt_Export_Client_Path As String = "InstClientExport"
+    End Class
+    Private _InstDatafilespath As String = ""
+    Private Const Mychar As String = "|"
+    Private Function WorkOn_PathSettings(ByVal lcPath As String) As Boolean
+        _InstDatafilespath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, lcPath) & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(_InstDatafilespath)
+        Return True
+    End Function
+    Private Function FileExists(ByVal lcFolder As String, ByVal lcFile As String) As Boolean
+        Return IO.File.Exists(lcFolder & lcFile)
+    End Function
+    ' The brokerage grids' check before their files are written: the grid's rows are there to write.
+    Private Function checkgridcontrolvalues(ByVal loGrid As DevExpress.XtraGrid.Views.Grid.GridView) As Boolean
+        Return loGrid IsNot Nothing
+    End Function
+    Private Sub ShowErrorDialog(ByVal ex As Exception, ByVal frm As Object)
+        ReportMembers.ErrorHandler(ex, frm)
+    End Sub
+    ' The export's queries under another program's service names: the program's clsMasterother builds them and
+    ' LD_DataTable runs them; the processing of the written files into the database (ProcessData) is that program's
+    ' engine, which answers with no status.
+    Private ReadOnly Property _clientBaseServices As TORVEDOR.clsMasterother
+        Get
+            Return objmasteroth
+        End Get
+    End Property
+    Private NotInheritable Class _CcmdataFunctions
+        Public Shared Function GetData(ByVal lcSql As String, ByVal lcParams As Object, ByVal lcIp As Object, ByVal lcUser As Object, ByRef lcErr As String, ByVal lcBranch As Object) As DataTable
+            If String.IsNullOrEmpty(lcSql) Then Return Nothing
+            Return LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcErr)
+        End Function
+        Public Shared Function ProcessData(ByVal lcRequest As String, ByVal loParams As ArrayList, ByVal lcParamXml As Object, ByVal lcIp As Object, ByVal lcUser As Object, ByVal lnMode As Integer) As String
+            Return ""
+        End Function
+    End Class
+
     ' The user who is logged in, under the name the Load's status query passes.
     Private ReadOnly Property gsUserId As String
         Get
@@ -210,12 +303,15 @@ Partial Public Class frmclmastinst
         End Function
     End Class
 
+    ' The other programs' settings, connection names, field-name constants and helpers the pieces name and no file
+    ' declares, on the paths that stop on hidden SQL or another program's engine (the export, the fetch, the address,
+    ' PIN, branch and dummy client checks, the grids' brokerage rules): each setting holds nothing until the code
+    ' sets it, each helper gives nothing back.
     Private _branchcode As Object
     Private _ccmModuleSelection As Object
     Private _clientLevel As Object
     Private _gClientcode As Object
     Private _GProd_name1 As Object
-    Private _InstDatafilespath As Object
     Private _paramxmlstr As Object
     Private _userIp As Object
     Private ACDBTAG As Object
@@ -357,11 +453,9 @@ Partial Public Class frmclmastinst
     Private mEditMode As Object
     Private mQryString As Object
     Private mreqcode As Object
-    Private Mychar As Object
     Private myLvClientDefinition As Object
     Private nbaccountid As Object
     Private nCopyclientaccid As Object
-    Private OBJCLIENTMAST As Object
     Private oBracodePrnt As Object
     Private openIndividual As Object
     Private pbFlagCopyclient As Object
@@ -408,12 +502,6 @@ Partial Public Class frmclmastinst
     Private Function CCMEventLOGUI(ParamArray args As Object()) As Object
         Return Nothing
     End Function
-    Private Function CCMMsgBoxShow(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
-    Private Function checkgridcontrolvalues(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
     Private Function clientqueryclick(ParamArray args As Object()) As Object
         Return Nothing
     End Function
@@ -433,9 +521,6 @@ Partial Public Class frmclmastinst
         Return Nothing
     End Function
     Private Function errlog(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
-    Private Function FileExists(ParamArray args As Object()) As Object
         Return Nothing
     End Function
     Private Function filldata(ParamArray args As Object()) As Object
@@ -465,9 +550,6 @@ Partial Public Class frmclmastinst
     Private Function gcRestServerList(ParamArray args As Object()) As Object
         Return Nothing
     End Function
-    Private Function GetCcmPath(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
     Private Function GetExportFileCode(ParamArray args As Object()) As Object
         Return Nothing
     End Function
@@ -484,9 +566,6 @@ Partial Public Class frmclmastinst
         Return Nothing
     End Function
     Private Function gfncComClnoFilter(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
-    Private Function gfncErrorDetail(ParamArray args As Object()) As Object
         Return Nothing
     End Function
     Private Function gfncEvMastMode(ParamArray args As Object()) As Object
@@ -585,37 +664,25 @@ Partial Public Class frmclmastinst
     Private Function Showbankfiranceinfo(ParamArray args As Object()) As Object
         Return Nothing
     End Function
-    Private Function ShowErrorDialog(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
     Private Function ShowNseinfo(ParamArray args As Object()) As Object
         Return Nothing
     End Function
     Private Function Username(ParamArray args As Object()) As Object
         Return Nothing
     End Function
-    Private Function WorkOn_PathSettings(ParamArray args As Object()) As Object
-        Return Nothing
-    End Function
     Private Function WriteToLog(ParamArray args As Object()) As Object
         Return Nothing
     End Function
-    Private _CcmdataFunctions As Object
     Private _ccmDematModuleSelectionEnum As Object
-    Private _clientBaseServices As Object
     Private BrokerageType As Object
     Private C_CONSTANT As Object
     Private CCLIENTCODE_TAG As Object
-    Private CCMActionStatus As Object
-    Private CCMMsgConstants As Object
-    Private CCMRegConstants As Object
     Private CFETCHDATAFRMNDB As Object
     Private clogin As Object
     Private clsDBUtils As Object
     Private clsError As Object
     Private clsGeneral As Object
     Private ClsMode As Object
-    Private ComBranchType As Object
     Private constQryColumnField As Object
     Private Database As Object
     Private DatabaseMode As Object
@@ -623,7 +690,6 @@ Partial Public Class frmclmastinst
     Private ExtraGrid As Object
     Private FrmCheckpan As Object
     Private gCon As Object
-    Private globalconstants As Object
     Private objClientMastQuery As Object
     Private objDBRecord As Object
     Private objToolBar As Object
@@ -636,7 +702,6 @@ Partial Public Class frmclmastinst
     Private RepositorychkTurnoverbuyer As Object
     Private RepositoryTextEdit As Object
     Private RepositoryTextEdit2 As Object
-    Private SD_GROUP_DB_Constants As Object
     Private SegmentGrid As Object
     Private ServiceCentric As Object
     Private sqlConnectClass As Object
@@ -679,8 +744,9 @@ Partial Public Class frmclmastinst
         End Sub
     End Class
 
-    ' The data access the Save, Edit and Find call: a query's rows, and a procedure called with the "NAME:value"
-    ' parameters the Save lists; both through the program's own LD_DataTable/LD_Execute.
+    ' The data access the Save and Edit call: a query's rows through the program's own LD_DataTable, and the Save's
+    ' write, another program's procedure engine (its procedure and parameter names no file declares), which answers
+    ' with no status: the Save stops before it, at its client-status query, which is hidden.
     Private NotInheritable Class clsDBAccess
         Public Shared Function GetValues(ByVal lcSql As String, ByVal lcConnection As Object, ByVal lcType As Object, ByVal lcUser As Object, ByRef lcWhere As String, ByVal loConnection As Object) As DataTable
             Dim lcErr As String = ""
