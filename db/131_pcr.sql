@@ -56,3 +56,67 @@ BEGIN
     oresult := 'ORA-20001: Unknown action ' || coalesce(icuact, '') || '.';
   END IF;
 END $$;
+
+-- PCR Direct Transfer (frmPcrDirectTransfer) and the profile change request screen (FrmDalvezoPCR): the columns their
+-- queries name that db/129's request tables lack, and the direct transfer's save (PK_PROFILEUPDATE.sp_DirectScanUpdated,
+-- the package a schema), which moves a request and its request types to the status chosen. The reply is 99~message.
+ALTER TABLE zensatro.tblclupdate ADD COLUMN IF NOT EXISTS dtrandate timestamp DEFAULT now(),
+    ADD COLUMN IF NOT EXISTS nformtype numeric, ADD COLUMN IF NOT EXISTS cannualincomeflag varchar(1),
+    ADD COLUMN IF NOT EXISTS cdelinkingflag varchar(1), ADD COLUMN IF NOT EXISTS ccommodityupdateflag varchar(1),
+    ADD COLUMN IF NOT EXISTS cphysicalrejectstatus varchar(1);
+ALTER TABLE zensatro.tblclupdaterequest ADD COLUMN IF NOT EXISTS cfirmnumber varchar(20),
+    ADD COLUMN IF NOT EXISTS cbranchcode varchar(20), ADD COLUMN IF NOT EXISTS cstatusflag varchar(1),
+    ADD COLUMN IF NOT EXISTS dtrandate timestamp DEFAULT now(), ADD COLUMN IF NOT EXISTS cusername varchar(100);
+CREATE SCHEMA IF NOT EXISTS pk_profileupdate;
+GRANT USAGE ON SCHEMA pk_profileupdate TO dba;
+CREATE PROCEDURE pk_profileupdate.sp_directscanupdated(OUT oresult varchar, icstatus varchar, intrannumber numeric,
+    incommonclientnumber numeric, icfirmnumber varchar, icbranchcode varchar, inrequesttype numeric, icrejectionreason varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  UPDATE zensatro.tblclupdate SET cstatusflag = icstatus
+   WHERE ntrannumber = intrannumber AND ncommonclientnumber = incommonclientnumber AND cfirmnumber = icfirmnumber;
+  IF NOT FOUND THEN
+    oresult := '01~No such request.';
+    RETURN;
+  END IF;
+  UPDATE zensatro.tblclupdaterequest SET cstatusflag = icstatus
+   WHERE ntrannumber = intrannumber AND ncommonclientnumber = incommonclientnumber
+     AND (coalesce(inrequesttype, 0) = 0 OR nreqtype = inrequesttype);
+  oresult := '99~Record Updated Successfully';
+END $$;
+
+-- DECODE in the forms the PCR screens' queries use that no other db file gives: a flag's Yes/No, two and three pairs
+-- without a default (the call status) and the request status's eleven pairs with a default.
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, otherwise text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
+              ELSE otherwise END
+$$;
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
+              WHEN expr IS NOT DISTINCT FROM s2 OR (expr IS NULL AND s2::text = '') THEN r2
+              END
+$$;
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
+              WHEN expr IS NOT DISTINCT FROM s2 OR (expr IS NULL AND s2::text = '') THEN r2
+              WHEN expr IS NOT DISTINCT FROM s3 OR (expr IS NULL AND s3::text = '') THEN r3
+              END
+$$;
+CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text, s4 anyelement, r4 text, s5 anyelement, r5 text, s6 anyelement, r6 text, s7 anyelement, r7 text, s8 anyelement, r8 text, s9 anyelement, r9 text, s10 anyelement, r10 text, s11 anyelement, r11 text, otherwise text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$
+  SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
+              WHEN expr IS NOT DISTINCT FROM s2 OR (expr IS NULL AND s2::text = '') THEN r2
+              WHEN expr IS NOT DISTINCT FROM s3 OR (expr IS NULL AND s3::text = '') THEN r3
+              WHEN expr IS NOT DISTINCT FROM s4 OR (expr IS NULL AND s4::text = '') THEN r4
+              WHEN expr IS NOT DISTINCT FROM s5 OR (expr IS NULL AND s5::text = '') THEN r5
+              WHEN expr IS NOT DISTINCT FROM s6 OR (expr IS NULL AND s6::text = '') THEN r6
+              WHEN expr IS NOT DISTINCT FROM s7 OR (expr IS NULL AND s7::text = '') THEN r7
+              WHEN expr IS NOT DISTINCT FROM s8 OR (expr IS NULL AND s8::text = '') THEN r8
+              WHEN expr IS NOT DISTINCT FROM s9 OR (expr IS NULL AND s9::text = '') THEN r9
+              WHEN expr IS NOT DISTINCT FROM s10 OR (expr IS NULL AND s10::text = '') THEN r10
+              WHEN expr IS NOT DISTINCT FROM s11 OR (expr IS NULL AND s11::text = '') THEN r11
+              ELSE otherwise END
+$$;

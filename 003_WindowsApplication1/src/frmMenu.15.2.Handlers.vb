@@ -19,12 +19,6 @@ Partial Public Class frmMenu
         frmComRptLet.Show()
     End Sub
 
-    Private Sub mnuPcrScanUpdate_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPcrScanUpdate.ItemClick
-        frmPcrDirectTransfer.MdiParent = Me
-        frmPcrDirectTransfer.Show()
-        mnuPcrScanUpdate.Enabled = False
-    End Sub
-
     Private Sub MnuDebarredFileImport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MnuDebarredFileImport.ItemClick
         FrmDalvezoImpDebarred.MdiParent = Me
         FrmDalvezoImpDebarred.Show()

@@ -371,4 +371,10 @@ Partial Public Class frmMenu
         mnuDalvezoBulkSearch.Enabled = False
     End Sub
 
+    Private Sub mnuPcrScanUpdate_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPcrScanUpdate.ItemClick
+        frmPcrDirectTransfer.MdiParent = Me
+        frmPcrDirectTransfer.Show()
+        mnuPcrScanUpdate.Enabled = False
+    End Sub
+
 End Class

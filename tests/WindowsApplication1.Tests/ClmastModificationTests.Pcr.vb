@@ -148,4 +148,70 @@ Partial Public Class ClmastModificationTests
         End Try
     End Sub
 
+    ''' <summary>A profile change request filed for a client of the client master is found with Browse: the screen shows
+    ''' the client, its branch, form number and type; Edit without a client asks for one first.</summary>
+    <Fact>
+    Public Sub ProfileChangeRequestShowsTheRequestBrowseFinds()
+        Dim rows = {"tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype) values (1311, 'PCR1311', 'PCR REQUEST CLIENT', 1)",
+                    "tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, nformtype, caddressflag) values (1311, 1311, 'PCR1311', 'FRM1311', 'PCR1311', 'F32', 'B32', 'A', 2, 'Y')",
+                    "tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag) values (1311, 1311, 3, 'F32', 'B32', 'A')"}
+        Dim pcr = OtherMastersTests.Opened("mnuDalvezoPCR", "FrmDalvezoPCR")
+        Try
+            For Each row In rows
+                PcrExecute("insert into " & row)
+            Next
+            Dim screen = pcr.Screen
+            Assert.Equal({"Please select a client first."}, PcrToolbar(screen, "Edit"))
+            Dim item = OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Browse")
+            Dim found = OtherMastersTests.Doing(Sub() item.PerformClick(), pick:="F32")
+            Assert.True({"Browse : PCR Entry"}.SequenceEqual(found), String.Join(" | ", found))
+            Assert.Equal({"PCR1311", "PCR REQUEST CLIENT", "B32", "FRM1311", "BANK CHANGE FORM"}, {"butEditClientCode", "ctxtClName", "butEditBranchCode", "ctxtformnumber", "ctxtFormType"}.Select(Function(c) CStr(OtherMastersTests.Member(screen, c).Text)))
+        Finally
+            OtherMastersTests.Leave(pcr)
+            For Each table In {"tblclupdaterequest", "tblclupdate", "tblclmast"}
+                PcrExecute("delete from " & table & " where ncommonclientnumber = 1311")
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>PCR Direct Transfer (for company 0022, whose statuses it offers) lists the scan-verified requests of
+    ''' the day and moves the ticked one to Received through sp_DirectScanUpdated.</summary>
+    <Fact>
+    Public Sub PcrDirectTransferMovesATickedRequestToReceived()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim info As Microsoft.VisualBasic.Collection = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gCompanyinfo").GetValue(Nothing)
+        Dim company = CStr(info(16))
+        Dim entity = Sub(code As String)
+                         info.Remove(16)
+                         If info.Count >= 16 Then info.Add(code, Before:=16) Else info.Add(code)
+                     End Sub
+        entity("0022")
+        Dim transfer As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+        Try
+            PcrExecute("insert into tblclmast (ncommonclientnumber, cclientcode, cclientname) values (1312, 'PCR1312', 'PCR TRANSFER CLIENT')")
+            PcrExecute("insert into tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag) values (1312, 1312, 'PCR1312', 'FRM1312', 'PCR1312', 'F33', 'B33', 'S')")
+            PcrExecute("insert into tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag) values (1312, 1312, 1, 'F33', 'B33', 'S')")
+            Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuPcrScanUpdate", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(menu)
+            OtherMastersTests.Doing(Sub() item.PerformClick())
+            transfer = (menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmPcrDirectTransfer" AndAlso Not f.IsDisposed), item)
+            Dim screen = transfer.Screen
+            Assert.Equal("U", CStr(OtherMastersTests.Member(screen, "lestatus").EditValue))
+            Dim refresh As DevExpress.XtraEditors.SimpleButton = OtherMastersTests.Member(screen, "cmdRefresh")
+            Assert.Empty(OtherMastersTests.Doing(Sub() refresh.PerformClick()))
+            Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, "grvwpcrScanUpdate")
+            Dim row = Enumerable.Range(0, grid.RowCount).Single(Function(r) CStr(grid.GetRowCellValue(r, "PCRNo")) = "PCR1312")
+            Assert.Equal("Scan Verified", CStr(grid.GetRowCellValue(row, "CurrentStatus")))
+            grid.SetRowCellValue(row, "Select", "1")
+            Dim save As DevExpress.XtraEditors.SimpleButton = OtherMastersTests.Member(screen, "CmdSave")
+            Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, OtherMastersTests.Doing(Sub() save.PerformClick()).Take(2))
+            Assert.Equal("U", CStr(OtherMastersTests.Rows("select cstatusflag from tblclupdate where ntrannumber = 1312").Rows(0)(0)))
+        Finally
+            If transfer.Screen IsNot Nothing Then OtherMastersTests.Leave(transfer)
+            entity(company)
+            For Each table In {"tblclupdaterequest", "tblclupdate", "tblclmast"}
+                PcrExecute("delete from " & table & " where ncommonclientnumber = 1312")
+            Next
+        End Try
+    End Sub
+
 End Class
