@@ -134,22 +134,9 @@ Partial Public Class ClmastModificationTests
             End Try
         End Using
     End Sub
-    ''' <summary>Profile Change Request opens FrmDalvezoPCR from its menu item with its toolbar and no client.</summary>
-    <Fact>
-    Public Sub ProfileChangeRequestOpensFromItsMenuItem()
-        Dim pcr = OtherMastersTests.Opened("mnuDalvezoPCR", "FrmDalvezoPCR")
-        Try
-            Dim screen = pcr.Screen
-            Assert.False(pcr.Button.Enabled)
-            Assert.Equal({"Edit", "Save", "Browse", "Find", "Exit"}, OtherMastersTests.Buttons(screen).Select(Function(i) i.Name).Where(Function(n) {"Edit", "Save", "Browse", "Find", "Exit"}.Contains(n)).ToArray())
-            Assert.Equal("", CStr(OtherMastersTests.Member(screen, "butEditClientCode").Text))
-        Finally
-            OtherMastersTests.Leave(pcr)
-        End Try
-    End Sub
-
     ''' <summary>A profile change request filed for a client of the client master is found with Browse: the screen shows
-    ''' the client, its branch, form number and type; Edit without a client asks for one first.</summary>
+    ''' the client, its branch, form number and type; Edit without a client asks for one first, and Save after Edit with
+    ''' no request page changed says there is nothing to save.</summary>
     <Fact>
     Public Sub ProfileChangeRequestShowsTheRequestBrowseFinds()
         Dim rows = {"tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype) values (1311, 'PCR1311', 'PCR REQUEST CLIENT', 1)",
@@ -166,6 +153,10 @@ Partial Public Class ClmastModificationTests
             Dim found = OtherMastersTests.Doing(Sub() item.PerformClick(), pick:="F32")
             Assert.True({"Browse : PCR Entry"}.SequenceEqual(found), String.Join(" | ", found))
             Assert.Equal({"PCR1311", "PCR REQUEST CLIENT", "B32", "FRM1311", "BANK CHANGE FORM"}, {"butEditClientCode", "ctxtClName", "butEditBranchCode", "ctxtformnumber", "ctxtFormType"}.Select(Function(c) CStr(OtherMastersTests.Member(screen, c).Text)))
+            Assert.Empty(PcrToolbar(screen, "Edit"))
+            Assert.Equal({" Do You Want To Save ?   ", "No data edited for Saving. "}, PcrToolbar(screen, "Save"))
+            Assert.Equal({" Do You Want To Exit ?   "}, PcrToolbar(screen, "Exit"))
+            Assert.True(screen.IsDisposed)
         Finally
             OtherMastersTests.Leave(pcr)
             For Each table In {"tblclupdaterequest", "tblclupdate", "tblclmast"}
