@@ -120,3 +120,39 @@ LANGUAGE sql IMMUTABLE AS $$
               WHEN expr IS NOT DISTINCT FROM s11 OR (expr IS NULL AND s11::text = '') THEN r11
               ELSE otherwise END
 $$;
+
+-- The call confirmation of a profile change request (frmCallConfirmation, from FrmDalvezoPCR) and the screen's accept
+-- or reject (PK_PROFILEUPDATE.sp_RequestAcceptReject): the call columns of the request's types, which db/129 lacks.
+-- A call confirmation sends its call status (C, F or P) with its attempts and remarks as "Y,remark,N, ,...,final";
+-- an accept or reject sends the request's new status.
+ALTER TABLE zensatro.tblclupdaterequest ADD COLUMN IF NOT EXISTS nreqtranno numeric,
+    ADD COLUMN IF NOT EXISTS cattempt1 varchar(1), ADD COLUMN IF NOT EXISTS cattempt2 varchar(1),
+    ADD COLUMN IF NOT EXISTS cattempt3 varchar(1), ADD COLUMN IF NOT EXISTS cattempt4 varchar(1),
+    ADD COLUMN IF NOT EXISTS cremark1 varchar(4000), ADD COLUMN IF NOT EXISTS cremark2 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cremark3 varchar(4000);
+CREATE PROCEDURE pk_profileupdate.sp_requestacceptreject(OUT oresult varchar, icstatus varchar, intrannumber numeric,
+    incommonclientnumber numeric, icfirmnumber varchar, icbranchcode varchar, inrequesttype numeric,
+    icrejectionreason varchar, iccallconfirm varchar, icusername varchar)
+LANGUAGE plpgsql AS $$
+DECLARE f text[] := string_to_array(coalesce(iccallconfirm, ''), ',');
+BEGIN
+  IF strpos(coalesce(iccallconfirm, ''), ',') > 0 THEN
+    UPDATE zensatro.tblclupdaterequest SET ccallconfirm = icstatus, cattempt1 = f[1], cremark1 = btrim(f[2]),
+        cattempt2 = f[3], cremark2 = btrim(f[4]), cattempt3 = f[5], cremark3 = btrim(f[6]), cattempt4 = f[7],
+        cremark4 = btrim(f[8]), cfinalremark = btrim(f[9]), cusername = icusername
+     WHERE ntrannumber = intrannumber AND ncommonclientnumber = incommonclientnumber AND nreqtype = inrequesttype;
+    UPDATE zensatro.tblclupdate SET ccallconfirm = icstatus
+     WHERE ntrannumber = intrannumber AND ncommonclientnumber = incommonclientnumber AND cfirmnumber = icfirmnumber;
+  ELSE
+    UPDATE zensatro.tblclupdaterequest SET cstatusflag = icstatus, cusername = icusername
+     WHERE ntrannumber = intrannumber AND ncommonclientnumber = incommonclientnumber
+       AND (coalesce(inrequesttype, 0) = 0 OR nreqtype = inrequesttype);
+    UPDATE zensatro.tblclupdate SET cstatusflag = icstatus
+     WHERE ntrannumber = intrannumber AND ncommonclientnumber = incommonclientnumber AND cfirmnumber = icfirmnumber;
+  END IF;
+  IF NOT FOUND THEN
+    oresult := '01~No such request.';
+    RETURN;
+  END IF;
+  oresult := '99~Record Updated Successfully';
+END $$;

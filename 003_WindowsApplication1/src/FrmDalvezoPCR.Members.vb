@@ -120,6 +120,7 @@ Partial Public Class FrmDalvezoPCR
         ctxtBranchName.Text = String.Empty
         ctxtformnumber.Text = String.Empty
         ctxtFormType.Text = String.Empty
+        butconfirm.Enabled = False
         tabCtrlProfile.TabPages.Clear()
         If OpenRequestTab IsNot Nothing Then OpenRequestTab.Clear()
         OpModeChanged(OperationMode.NonEdit)
@@ -157,6 +158,8 @@ Partial Public Class FrmDalvezoPCR
             ctxtBranchName.Text = loRow("BranchName").ToString.Trim
             ctxtformnumber.Text = CurrentFormCode
             ctxtFormType.Text = CurrentFormType
+            ' A shown request's call can be confirmed, as the other program's stage links allow for a valid client (.5.vb).
+            butconfirm.Enabled = True
             For Each loPage As DevExpress.XtraTab.XtraTabPage In tabCtrlProfile.TabPages
                 TryCast(loPage.Controls(0), IDataOperations).LoadRequestData()
             Next

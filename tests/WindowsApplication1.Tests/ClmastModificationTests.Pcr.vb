@@ -134,14 +134,51 @@ Partial Public Class ClmastModificationTests
             End Try
         End Using
     End Sub
+    ''' <summary>Does the step and answers what it opens: Yes to each message (its text is kept); on the call
+    ''' confirmation window, the call confirmed at the first attempt with a remark, saved, then the window closed.</summary>
+    Private Shared Function PcrCallConfirmation(action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim saved = False
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                   Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+                                   If text IsNot Nothing Then
+                                       shown.Add(CStr(text.GetValue(f)))
+                                       f.DialogResult = DialogResult.Yes
+                                   ElseIf TypeOf f Is WindowsApplication1.frmCallConfirmation AndAlso Not saved Then
+                                       saved = True
+                                       Dim view As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(f, "grvwCallconfirmation")
+                                       view.SetRowCellValue(0, "Status", "Call Confirm")
+                                       view.SetRowCellValue(0, "Attempt 1", "1")
+                                       view.SetRowCellValue(0, "Remark 1", "spoke to the client")
+                                       Dim save As DevExpress.XtraEditors.SimpleButton = OtherMastersTests.Member(f, "butSave")
+                                       f.BeginInvoke(New MethodInvoker(Sub()
+                                                                           save.PerformClick()
+                                                                           f.Close()
+                                                                       End Sub))
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+            Application.DoEvents()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
     ''' <summary>A profile change request filed for a client of the client master is found with Browse: the screen shows
-    ''' the client, its branch, form number and type; Edit without a client asks for one first, and Save after Edit with
-    ''' no request page changed says there is nothing to save.</summary>
+    ''' the client, its branch, form number and type; its call is confirmed (frmCallConfirmation) and read back; Edit
+    ''' without a client asks for one first, and Save after Edit with no request page changed says there is nothing to
+    ''' save.</summary>
     <Fact>
-    Public Sub ProfileChangeRequestShowsTheRequestBrowseFinds()
+    Public Sub ProfileChangeRequestShowsTheRequestBrowseFindsAndConfirmsItsCall()
         Dim rows = {"tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype) values (1311, 'PCR1311', 'PCR REQUEST CLIENT', 1)",
                     "tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, nformtype, caddressflag) values (1311, 1311, 'PCR1311', 'FRM1311', 'PCR1311', 'F32', 'B32', 'A', 2, 'Y')",
-                    "tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag) values (1311, 1311, 3, 'F32', 'B32', 'A')"}
+                    "tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag) values (1311, 1311, 1, 'F32', 'B32', 'A')"}
         Dim pcr = OtherMastersTests.Opened("mnuDalvezoPCR", "FrmDalvezoPCR")
         Try
             For Each row In rows
@@ -153,6 +190,9 @@ Partial Public Class ClmastModificationTests
             Dim found = OtherMastersTests.Doing(Sub() item.PerformClick(), pick:="F32")
             Assert.True({"Browse : PCR Entry"}.SequenceEqual(found), String.Join(" | ", found))
             Assert.Equal({"PCR1311", "PCR REQUEST CLIENT", "B32", "FRM1311", "BANK CHANGE FORM"}, {"butEditClientCode", "ctxtClName", "butEditBranchCode", "ctxtformnumber", "ctxtFormType"}.Select(Function(c) CStr(OtherMastersTests.Member(screen, c).Text)))
+            Dim confirm As DevExpress.XtraEditors.SimpleButton = OtherMastersTests.Member(screen, "butconfirm")
+            Assert.Equal({" Do You Want To Confirm Call for Profile request ? ", " Do You Want To Save ?  ", " Data saved successfully. "}, PcrCallConfirmation(Sub() confirm.PerformClick()))
+            Assert.Equal({"C", "Y", "spoke to the client"}, OtherMastersTests.Rows("select ccallconfirm, cattempt1, cremark1 from tblclupdaterequest where ntrannumber = 1311").Rows(0).ItemArray.Select(Function(v) CStr(v)))
             Assert.Empty(PcrToolbar(screen, "Edit"))
             Assert.Equal({" Do You Want To Save ?   ", "No data edited for Saving. "}, PcrToolbar(screen, "Save"))
             Assert.Equal({" Do You Want To Exit ?   "}, PcrToolbar(screen, "Exit"))
