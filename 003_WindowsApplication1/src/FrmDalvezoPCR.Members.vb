@@ -348,13 +348,7 @@ End Class
 ''' <summary>Enables or disables a request page's editors as its mode changes.</summary>
 Friend Module EnableDisableFields
     Friend Sub DisableControl(ByVal poParent As Control, ByVal poExcept As Object, ByVal pbAll As Boolean)
-        For Each loControl As Control In poParent.Controls
-            If TypeOf loControl Is DevExpress.XtraEditors.BaseEdit Then
-                CType(loControl, DevExpress.XtraEditors.BaseEdit).Properties.ReadOnly = True
-            Else
-                DisableControl(loControl, poExcept, pbAll)
-            End If
-        Next
+        EnableControl(poParent, poExcept, False)
     End Sub
     Friend Sub EnableControl(ByVal poParent As Control, ByVal poRequest As Object, ByVal pbEnable As Boolean)
         For Each loControl As Control In poParent.Controls
