@@ -120,6 +120,7 @@ Partial Public Class FrmDalvezoPCR
         ctxtBranchName.Text = String.Empty
         ctxtformnumber.Text = String.Empty
         ctxtFormType.Text = String.Empty
+        butconfirm.Enabled = False
         tabCtrlProfile.TabPages.Clear()
         If OpenRequestTab IsNot Nothing Then OpenRequestTab.Clear()
         OpModeChanged(OperationMode.NonEdit)
@@ -157,6 +158,8 @@ Partial Public Class FrmDalvezoPCR
             ctxtBranchName.Text = loRow("BranchName").ToString.Trim
             ctxtformnumber.Text = CurrentFormCode
             ctxtFormType.Text = CurrentFormType
+            ' A shown request's call can be confirmed, as the other program's stage links allow for a valid client (.5.vb).
+            butconfirm.Enabled = True
             For Each loPage As DevExpress.XtraTab.XtraTabPage In tabCtrlProfile.TabPages
                 TryCast(loPage.Controls(0), IDataOperations).LoadRequestData()
             Next
@@ -345,13 +348,7 @@ End Class
 ''' <summary>Enables or disables a request page's editors as its mode changes.</summary>
 Friend Module EnableDisableFields
     Friend Sub DisableControl(ByVal poParent As Control, ByVal poExcept As Object, ByVal pbAll As Boolean)
-        For Each loControl As Control In poParent.Controls
-            If TypeOf loControl Is DevExpress.XtraEditors.BaseEdit Then
-                CType(loControl, DevExpress.XtraEditors.BaseEdit).Properties.ReadOnly = True
-            Else
-                DisableControl(loControl, poExcept, pbAll)
-            End If
-        Next
+        EnableControl(poParent, poExcept, False)
     End Sub
     Friend Sub EnableControl(ByVal poParent As Control, ByVal poRequest As Object, ByVal pbEnable As Boolean)
         For Each loControl As Control In poParent.Controls
