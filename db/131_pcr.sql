@@ -30,7 +30,8 @@ BEGIN
     END LOOP;
     RETURN 100 - (prev[length(b) + 1] * 100 / greatest(length(a), length(b)));
 END $$;
-CREATE TABLE zensatro.tblldcldocuments (ncommonclientnumber numeric, cpassportno varchar(20), cccemailaddress varchar(100));
+CREATE TABLE zensatro.tblldcldocuments (ncommonclientnumber numeric, cpassportno varchar(20), cccemailaddress varchar(100),
+    cmasterpancode varchar(20), cmasterpanrelationship varchar(50), cuccservicerequired varchar(1));
 CREATE TABLE ldbo.accountemaildetail (firmnumber varchar(10), code varchar(20), oowncode varchar(20), email varchar(100), cemailcc varchar(100));
 ALTER TABLE ldbo.accountgensplit ADD COLUMN IF NOT EXISTS code varchar(20), ADD COLUMN IF NOT EXISTS cstatus varchar(1);
 ALTER TABLE ldbo.tblclientuccdetail ADD COLUMN IF NOT EXISTS cpassportno varchar(20);
@@ -85,8 +86,9 @@ BEGIN
   oresult := '99~Record Updated Successfully';
 END $$;
 
--- DECODE in the forms the PCR screens' queries use that no other db file gives: a flag's Yes/No, two and three pairs
--- without a default (the call status) and the request status's eleven pairs with a default.
+-- DECODE in the forms the PCR screens' queries use: a flag's Yes/No, two and three pairs
+-- without a default (the call status), and the request status's eleven pairs with a default (db/130's, here with a
+-- NULL matching a NULL or empty search, as Oracle's does).
 CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, otherwise text) RETURNS text
 LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
@@ -105,7 +107,7 @@ LANGUAGE sql IMMUTABLE AS $$
               WHEN expr IS NOT DISTINCT FROM s3 OR (expr IS NULL AND s3::text = '') THEN r3
               END
 $$;
-CREATE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text, s4 anyelement, r4 text, s5 anyelement, r5 text, s6 anyelement, r6 text, s7 anyelement, r7 text, s8 anyelement, r8 text, s9 anyelement, r9 text, s10 anyelement, r10 text, s11 anyelement, r11 text, otherwise text) RETURNS text
+CREATE OR REPLACE FUNCTION zensatro.decode(expr anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text, s4 anyelement, r4 text, s5 anyelement, r5 text, s6 anyelement, r6 text, s7 anyelement, r7 text, s8 anyelement, r8 text, s9 anyelement, r9 text, s10 anyelement, r10 text, s11 anyelement, r11 text, otherwise text) RETURNS text
 LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE WHEN expr IS NOT DISTINCT FROM s1 OR (expr IS NULL AND s1::text = '') THEN r1
               WHEN expr IS NOT DISTINCT FROM s2 OR (expr IS NULL AND s2::text = '') THEN r2

@@ -220,7 +220,7 @@ Partial Public Class ClmastModificationTests
         Dim transfer As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
         Try
             PcrExecute("insert into tblclmast (ncommonclientnumber, cclientcode, cclientname) values (1312, 'PCR1312', 'PCR TRANSFER CLIENT')")
-            PcrExecute("insert into tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag) values (1312, 1312, 'PCR1312', 'FRM1312', 'PCR1312', 'F33', 'B33', 'S')")
+            PcrExecute("insert into tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, dtrandate) values (1312, 1312, 'PCR1312', 'FRM1312', 'PCR1312', 'F33', 'B33', 'S', current_date)")
             PcrExecute("insert into tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag) values (1312, 1312, 1, 'F33', 'B33', 'S')")
             Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuPcrScanUpdate", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(menu)
             OtherMastersTests.Doing(Sub() item.PerformClick())

@@ -202,7 +202,7 @@ Partial Public Class ClmastModificationTests
     ''' changed and the form's scan uploaded, Save (Punch) sends the files and the zipped scan by FTP and SP_PROFILEUPDATE,
     ''' through the service's host, files the client's new request: punched, its contact change and its changes entry.
     ''' </summary>
-    <Fact(Skip:="Waits for db/131's tblldcldocuments to hold the client documents' cmasterpancode, cmasterpanrelationship and cuccservicerequired, which the screen reads")>
+    <Fact>
     Public Sub BranchPunchFilesANewContactChangeRequest()
         Dim scan = IO.Path.Combine(IO.Path.GetTempPath(), "CM13001FORM.JPG")
         Using image As New Drawing.Bitmap(8, 8)
