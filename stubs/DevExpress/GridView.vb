@@ -274,8 +274,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                 RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, row))
             End If
             Dim col = ColumnOf(Dgv.CurrentCell.ColumnIndex)
-            If col IsNot _focusedColumn Then
-                Dim prevCol = _focusedColumn
+            If col IsNot FocusedColumn Then
+                Dim prevCol = FocusedColumn
                 _focusedColumn = col
                 RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(prevCol, col))
             End If
@@ -317,7 +317,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Return If(_focusedColumn, Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).FirstOrDefault())
             End Get
             Set(value As GridColumn)
-                Dim prev = _focusedColumn
+                ' The column left is the one the getter gave: the first visible one until another is focused.
+                Dim prev = FocusedColumn
                 _focusedColumn = value
                 SyncFocusToGrid()
                 If prev IsNot value Then RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(prev, value))

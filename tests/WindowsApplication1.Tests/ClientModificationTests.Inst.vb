@@ -68,7 +68,6 @@ Partial Public Class ClientModificationTests
             ctl("ccboFirmnumber").Text = "1"
             InstInvoke(f, "ccboFirmnumber_Validated")
             ctl("Rdgrprecselection").SelectedIndex = 0
-            CType(ctl("grvwldjobbingbrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedColumn = CType(ctl("grvwldjobbingbrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).Columns("CBOOKTYPE")
             Dim refresh As DevExpress.XtraEditors.SimpleButton = ctl("cmdRefresh")
             ' The screen's own message (Select Client Code) under its caption.
             Assert.Equal({"ZENSATRO - " & f.Text}, LoginTests.Answering(Sub() refresh.PerformClick()))
