@@ -1258,7 +1258,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
     End Class
-
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
@@ -1289,7 +1288,6 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
     End Class
 
     ''' <summary>What is under a point of a grid view.</summary>
-
     Public Class GridHitInfo
         Public Property HitTest As GridHitTest
         Public Property RowHandle As Integer = GridControlRows.InvalidRowHandle

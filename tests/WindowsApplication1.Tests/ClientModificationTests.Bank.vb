@@ -70,8 +70,8 @@ Partial Public Class ClientModificationTests
             Assert.True(f.IsDisposed)
             Assert.True(button.Enabled)
         Finally
-            InstExecute("DELETE FROM zensatro.tblldclbankdetails WHERE cbankcode = 'ICIC' AND cbankaccountnumber = '00012345678'")
-            InstExecute("UPDATE zensatro.tblldclbankdetails SET cifsccode = 'HDFC0000001' WHERE cbankaccountnumber = '50100012345'")
+            ReportsTests.Execute("DELETE FROM zensatro.tblldclbankdetails WHERE cbankcode = 'ICIC' AND cbankaccountnumber = '00012345678'")
+            ReportsTests.Execute("UPDATE zensatro.tblldclbankdetails SET cifsccode = 'HDFC0000001' WHERE cbankaccountnumber = '50100012345'")
             For Each x In menu.MdiChildren
                 x.Dispose()
             Next

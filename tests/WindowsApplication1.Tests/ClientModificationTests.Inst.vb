@@ -77,7 +77,7 @@ Partial Public Class ClientModificationTests
             For Each kind In {"jobbingbrok|cjobbingbrokcode|NSE|JB01", "jobbingbrok|cjobbingbrokcode|BSE|JB02", "deliverybrok|cdeliverybrokcode|NSE|DB01",
                               "turnover|cturnoverbrokcode|NSE|TB01", "extracharges|cextrachargescode|NSE|EC01", "carrybrok|ccarrybrokcode|NSE|CB01"}
                 Dim k = kind.Split("|"c)
-                InstExecute("INSERT INTO zensatro.tblstcildcl" & k(0) & " (cldowncode, cfirmnumber, cexchcode, cbooktype, cgroupcode, nprouctcode, " & k(1) &
+                ReportsTests.Execute("INSERT INTO zensatro.tblstcildcl" & k(0) & " (cldowncode, cfirmnumber, cexchcode, cbooktype, cgroupcode, nprouctcode, " & k(1) &
                             ", dvalidupto, dmodifieddate, cmaker, nbroktransactionno) VALUES ('INST01', '1', '" & k(2) & "', 'N', 'G1', 1, '" & k(3) & "', date '2030-03-31', now(), 'CCMADMIN', 0)")
             Next
             Dim refreshing = LoginTests.Answering(Sub() refresh.PerformClick())
@@ -149,7 +149,7 @@ Partial Public Class ClientModificationTests
             Dim clients As DevExpress.XtraEditors.CheckedComboBoxEdit = ctl("ccboclient")
             Assert.Equal({"INST01"}, clients.Properties.Items.Cast(Of Object).Select(Function(i) CStr(CType(i, DevExpress.XtraEditors.Controls.CheckedListBoxItem).Value)).ToArray())
             clients.EditValue = "INST01"
-            InstExecute("INSERT INTO zensatro.tblstcildcldeliverybrok (cldowncode, cfirmnumber, cexchcode, cbooktype, cgroupcode, nprouctcode, cdeliverybrokcode, dvalidupto, dmodifieddate, cmaker, nbroktransactionno) VALUES ('INST01', '1', 'NSE', 'N', 'G1', 1, 'DB01', date '2030-03-31', now(), 'CCMADMIN', 0)")
+            ReportsTests.Execute("INSERT INTO zensatro.tblstcildcldeliverybrok (cldowncode, cfirmnumber, cexchcode, cbooktype, cgroupcode, nprouctcode, cdeliverybrokcode, dvalidupto, dmodifieddate, cmaker, nbroktransactionno) VALUES ('INST01', '1', 'NSE', 'N', 'G1', 1, 'DB01', date '2030-03-31', now(), 'CCMADMIN', 0)")
             Assert.Empty(OtherMastersTests.Doing(Sub() CType(ctl("cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
             CType(ctl("grvwlddeliverybrokerage"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "BROKCODE", "DB07")
             Assert.Equal({"Do You Want To save the Record", "Record Saved Successfully"}, OtherMastersTests.Doing(Sub() CType(ctl("cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
@@ -169,9 +169,9 @@ Partial Public Class ClientModificationTests
     ''' Branch login.</summary>
     Private Shared Sub InstLeaveBrokerageChange(menu As WindowsApplication1.frmMenu, button As DevExpress.XtraBars.BarItem, ftp As IDisposable)
         ftp.Dispose()
-        InstExecute("DELETE FROM zensatro.tblldbrokclmast WHERE cldowncode = 'INST01'")
+        ReportsTests.Execute("DELETE FROM zensatro.tblldbrokclmast WHERE cldowncode = 'INST01'")
         For Each kind In {"jobbingbrok", "deliverybrok", "turnover", "extracharges", "carrybrok"}
-            InstExecute("DELETE FROM zensatro.tblstcildcl" & kind & " WHERE cldowncode = 'INST01'")
+            ReportsTests.Execute("DELETE FROM zensatro.tblstcildcl" & kind & " WHERE cldowncode = 'INST01'")
         Next
         If menu IsNot Nothing Then
             For Each f In menu.MdiChildren
@@ -180,11 +180,6 @@ Partial Public Class ClientModificationTests
         End If
         If button IsNot Nothing Then button.Enabled = True
         InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
-    End Sub
-
-    ''' <summary>Runs the program's LD_Execute on the test's own rows.</summary>
-    Private Shared Sub InstExecute(sql As String)
-        InstProgram.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", InstAny).Invoke(Nothing, {sql})
     End Sub
 
     Private Shared Sub InstInvoke(f As Form, handler As String)

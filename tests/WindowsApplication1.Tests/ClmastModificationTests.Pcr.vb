@@ -11,10 +11,6 @@ Partial Public Class ClmastModificationTests
         Return OtherMastersTests.Doing(Sub() item.PerformClick())
     End Function
 
-    Private Shared Sub PcrExecute(sql As String)
-        GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {sql})
-    End Sub
-
     ''' <summary>The PCR group master groups a request type under a form type: the saved pair shows in its grid.</summary>
     <Fact>
     Public Sub PcrGroupMasterGroupsARequestTypeUnderAFormType()
@@ -30,7 +26,7 @@ Partial Public Class ClmastModificationTests
             Assert.True(screen.IsDisposed)
         Finally
             OtherMastersTests.Leave(group)
-            PcrExecute("update tblclrequestdesc set nformno = null where nrequestno = 131")
+            ReportsTests.Execute("update tblclrequestdesc set nformno = null where nrequestno = 131")
         End Try
     End Sub
 
@@ -47,7 +43,7 @@ Partial Public Class ClmastModificationTests
             Assert.Equal({"Do You Want To Exit"}, PcrToolbar(screen, "Exit"))
         Finally
             OtherMastersTests.Leave(request)
-            PcrExecute("update tblclrequestdesc set cconfirm = 'N' where nrequestno = 132")
+            ReportsTests.Execute("update tblclrequestdesc set cconfirm = 'N' where nrequestno = 132")
         End Try
     End Sub
 
@@ -65,7 +61,7 @@ Partial Public Class ClmastModificationTests
         Dim search = OtherMastersTests.Opened("mnuDalvezoBulkSearch", "FrmDalvezoBulkSearch")
         Try
             For Each row In client
-                PcrExecute("insert into " & row)
+                ReportsTests.Execute("insert into " & row)
             Next
             Dim screen = search.Screen
             OtherMastersTests.Member(screen, "RadioGroup1").SelectedIndex = 0
@@ -81,7 +77,7 @@ Partial Public Class ClmastModificationTests
         Finally
             OtherMastersTests.Leave(search)
             For Each row In client
-                PcrExecute("delete from " & row.Split(" "c)(0) & " where ncommonclientnumber = 1310")
+                ReportsTests.Execute("delete from " & row.Split(" "c)(0) & " where ncommonclientnumber = 1310")
             Next
         End Try
     End Sub
@@ -106,7 +102,7 @@ Partial Public Class ClmastModificationTests
             Assert.Equal(0, OtherMastersTests.Rows("select nid from tblrgrblockseries where cseriescode = 'PCRS1'").Rows.Count)
         Finally
             OtherMastersTests.Leave(block)
-            PcrExecute("delete from tblrgrblockseries where cseriescode = 'PCRS1'")
+            ReportsTests.Execute("delete from tblrgrblockseries where cseriescode = 'PCRS1'")
         End Try
     End Sub
 
@@ -130,7 +126,7 @@ Partial Public Class ClmastModificationTests
                 GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
                 If block.Screen IsNot Nothing Then OtherMastersTests.Leave(block)
                 If Not host.HasExited Then host.Kill() : host.WaitForExit()
-                PcrExecute("delete from tblrgrblockseries where cseriescode = 'PCRB1'")
+                ReportsTests.Execute("delete from tblrgrblockseries where cseriescode = 'PCRB1'")
             End Try
         End Using
     End Sub
@@ -182,7 +178,7 @@ Partial Public Class ClmastModificationTests
         Dim pcr = OtherMastersTests.Opened("mnuDalvezoPCR", "FrmDalvezoPCR")
         Try
             For Each row In rows
-                PcrExecute("insert into " & row)
+                ReportsTests.Execute("insert into " & row)
             Next
             Dim screen = pcr.Screen
             Assert.Equal({"Please select a client first."}, PcrToolbar(screen, "Edit"))
@@ -200,7 +196,7 @@ Partial Public Class ClmastModificationTests
         Finally
             OtherMastersTests.Leave(pcr)
             For Each table In {"tblclupdaterequest", "tblclupdate", "tblclmast"}
-                PcrExecute("delete from " & table & " where ncommonclientnumber = 1311")
+                ReportsTests.Execute("delete from " & table & " where ncommonclientnumber = 1311")
             Next
         End Try
     End Sub
@@ -219,9 +215,9 @@ Partial Public Class ClmastModificationTests
         entity("0022")
         Dim transfer As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
         Try
-            PcrExecute("insert into tblclmast (ncommonclientnumber, cclientcode, cclientname) values (1312, 'PCR1312', 'PCR TRANSFER CLIENT')")
-            PcrExecute("insert into tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, dtrandate) values (1312, 1312, 'PCR1312', 'FRM1312', 'PCR1312', 'F33', 'B33', 'S', current_date)")
-            PcrExecute("insert into tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag) values (1312, 1312, 1, 'F33', 'B33', 'S')")
+            ReportsTests.Execute("insert into tblclmast (ncommonclientnumber, cclientcode, cclientname) values (1312, 'PCR1312', 'PCR TRANSFER CLIENT')")
+            ReportsTests.Execute("insert into tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, dtrandate) values (1312, 1312, 'PCR1312', 'FRM1312', 'PCR1312', 'F33', 'B33', 'S', current_date)")
+            ReportsTests.Execute("insert into tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag) values (1312, 1312, 1, 'F33', 'B33', 'S')")
             Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuPcrScanUpdate", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(menu)
             OtherMastersTests.Doing(Sub() item.PerformClick())
             transfer = (menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmPcrDirectTransfer" AndAlso Not f.IsDisposed), item)
@@ -240,7 +236,7 @@ Partial Public Class ClmastModificationTests
             If transfer.Screen IsNot Nothing Then OtherMastersTests.Leave(transfer)
             entity(company)
             For Each table In {"tblclupdaterequest", "tblclupdate", "tblclmast"}
-                PcrExecute("delete from " & table & " where ncommonclientnumber = 1312")
+                ReportsTests.Execute("delete from " & table & " where ncommonclientnumber = 1312")
             Next
         End Try
     End Sub

@@ -78,13 +78,13 @@ Partial Public Class ClmastModificationTests
                          "tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag, cusername) values (13001, 13001, 4, 'F30', 'B30', 'B', 'CCMADMIN'), (13002, 13001, 4, 'F30', 'B30', 'A', 'CCMADMIN')",
                          "tblcladdressupdated (ntrannumber, ncommonclientnumber, cfirmnumber, cmobilenumber, cemailaddress, cmobilerelation, cemailrelation, cfamilyflag) values (13001, 13001, 'F30', '9000013111', 'client13001@example.com', 'Self', 'Self', 'Y'), (13002, 13001, 'F30', '9000013222', 'client13001@example.com', 'Self', 'Self', 'Y')",
                          "tblcldetailsupdated (ntrannumber, ncommonclientnumber, cfirmnumber, neconfirmation, cpannumber) values (13001, 13001, 'F30', 1, 'MODZZ1301K'), (13002, 13001, 'F30', 1, 'MODZZ1301K')"}
-            PcrExecute("insert into " & row)
+            ReportsTests.Execute("insert into " & row)
         Next
     End Sub
 
     Private Shared Sub DropClientRequests()
         For Each table In {"tblclmast", "tblcldetails", "tblldcldetails", "tblldcldpbank", "tblclupdate", "tblclupdaterequest", "tblcladdressupdated", "tblcldetailsupdated", "tblpcrchangedetails", "tblclupdateaudit", "tblclupdaterequestaudit"}
-            PcrExecute("delete from " & table & " where ncommonclientnumber = 13001")
+            ReportsTests.Execute("delete from " & table & " where ncommonclientnumber = 13001")
         Next
     End Sub
 
@@ -213,11 +213,11 @@ Partial Public Class ClmastModificationTests
             Try
                 opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification", branch:=True)
                 SeedClientRequests()
-                PcrExecute("delete from tblclupdate where ncommonclientnumber = 13001")
-                PcrExecute("delete from tblclupdaterequest where ncommonclientnumber = 13001")
-                PcrExecute("insert into tblclientinward (cclientcode, nserialno, cdoctype, cmodtype, cclientstatus) values ('CM13001', 13003, 9, '4', 'I')")
-                PcrExecute("insert into tblccmkracldetails (ncommonclientnumber, nholder) values (13001, 1)")
-                PcrExecute("update tblldcldetails set cfamilyflag = 'Y', cmobilefamily = 'Self', cemailfamily = 'Self' where ncommonclientnumber = 13001")
+                ReportsTests.Execute("delete from tblclupdate where ncommonclientnumber = 13001")
+                ReportsTests.Execute("delete from tblclupdaterequest where ncommonclientnumber = 13001")
+                ReportsTests.Execute("insert into tblclientinward (cclientcode, nserialno, cdoctype, cmodtype, cclientstatus) values ('CM13001', 13003, 9, '4', 'I')")
+                ReportsTests.Execute("insert into tblccmkracldetails (ncommonclientnumber, nholder) values (13001, 1)")
+                ReportsTests.Execute("update tblldcldetails set cfamilyflag = 'Y', cmobilefamily = 'Self', cemailfamily = 'Self' where ncommonclientnumber = 13001")
                 Dim screen = opened.Screen
                 OtherMastersTests.Click(screen, "New")
                 Assert.Equal({"Browse : Client Details Modification Branch"}, OtherMastersTests.Click(screen, "Browse", pick:="13001"))
@@ -238,8 +238,8 @@ Partial Public Class ClmastModificationTests
             Finally
                 If opened.Screen IsNot Nothing Then
                     DropClientRequests()
-                    PcrExecute("delete from tblclientinward where cclientcode = 'CM13001'")
-                    PcrExecute("delete from tblccmkracldetails where ncommonclientnumber = 13001")
+                    ReportsTests.Execute("delete from tblclientinward where cclientcode = 'CM13001'")
+                    ReportsTests.Execute("delete from tblccmkracldetails where ncommonclientnumber = 13001")
                 End If
                 GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
                 If opened.Screen IsNot Nothing Then

@@ -183,7 +183,7 @@ Public Class ReportsTests
     End Sub
 
     ''' <summary>Runs the program's LD_Execute on the test's own rows.</summary>
-    Private Shared Sub Execute(sql As String)
+    Friend Shared Sub Execute(sql As String)
         GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, {sql})
     End Sub
 
