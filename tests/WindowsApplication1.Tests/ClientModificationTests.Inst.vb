@@ -14,7 +14,7 @@ Partial Public Class ClientModificationTests
             Dim ok As Boolean
             Assert.Empty(LoginTests.Answering(Sub()
                                                   ok = login.OnLoginLoad()
-                                                  If branch Then InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 1)
+                                                  InstProgram.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
                                                   ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
                                               End Sub))
             Assert.True(ok)
