@@ -8,7 +8,6 @@ Partial Public Class frmAddressChangeMaster
     Private Delegate Sub BrowseRequestedEventHandler()
     Private Delegate Sub CloseRequestedEventHandler()
     Private Delegate Sub ToolbarActionCEventHandler()
-    Private Event SaveClick()
 End Class
 
 Partial Public Class frmNomineeDetails

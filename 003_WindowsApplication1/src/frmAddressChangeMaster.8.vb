@@ -162,11 +162,11 @@ Partial Public Class frmAddressChangeMaster
             arlToolbar = New ArrayList()
             strvalue = ""
             With arlToolbar
-                .Add("")
-                .Add("")
-                .Add("")
-                .Add("")
-                .Add("")
+                .Add(clspk.strAdd)
+                .Add(clspk.strSave)
+                .Add(clspk.strCancel)
+                .Add(clspk.strRefresh)
+                .Add(clspk.strExit)
             End With
             clsmnu.LD_ToolBar(Me, brMainMenu, Bar2, arlToolbar)
             clsdlgmodify.LD_EnableChange(Me, False)
@@ -219,6 +219,8 @@ Partial Public Class frmAddressChangeMaster
                 Case clspk.strAdd
                     ' Add Button Click
                     RaiseEvent cmdAdd_Click()
+                Case clspk.strSave
+                    RaiseEvent SaveClick()
                 Case clspk.strCancel
                     ' Cancel Button Click
                     RaiseEvent cmdCancel_Click()

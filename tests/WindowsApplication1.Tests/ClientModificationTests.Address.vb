@@ -41,23 +41,7 @@ Partial Public Class ClientModificationTests
             Assert.Equal(row + 1, navigator.Position)
 
             ' F10: the quick search lists the clients whose code holds the text typed, and the pick is shown.
-            Dim picker As New Timer With {.Interval = 1}
-            AddHandler picker.Tick, Sub()
-                                        Dim search = Application.OpenForms.OfType(Of WindowsApplication1.frmQuickSearch)().FirstOrDefault()
-                                        If search Is Nothing OrElse Not search.Visible Then Return
-                                        picker.Stop()
-                                        CType(part(search, "ctxtSearch"), Control).Text = "AC1381"
-                                        Dim grid = CType(part(search, "grdClients"), DataGridView)
-                                        grid.CurrentCell = grid.Rows(0).Cells(0)
-                                        search.GetType().GetMethod("PickClient", flags).Invoke(search, Nothing)
-                                    End Sub
-            picker.Start()
-            Dim found As List(Of String)
-            Try
-                found = LoginTests.Answering(Sub() press(Keys.F10))
-            Finally
-                picker.Stop()
-            End Try
+            Dim found = AddressQuickSearch(screen, "AC1381")
             Assert.True("AC1381" = CType(part(screen, "ctxtclientcode"), Control).Text, String.Join(" | ", found))
             Assert.Equal("KAVITA DESHPANDE", CType(part(screen, "ctxtClientName"), Control).Text)
             Assert.Equal("kavita.d@localhost", CType(part(screen, "ctxtGencorreemail"), Control).Text)
@@ -67,6 +51,79 @@ Partial Public Class ClientModificationTests
             Assert.Equal("12 LAKE VIEW ROAD", CType(part(screen, "ctxtnsdladdress1"), Control).Text)
             Assert.Equal(row, navigator.Position)
         Finally
+            LoginTests.Answering(Sub()
+                                     If screen IsNot Nothing Then screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
+
+    ''' <summary>Presses F10 on the address change and picks the client of this code in the quick search it opens;
+    ''' gives the messages shown.</summary>
+    Private Shared Function AddressQuickSearch(screen As Form, code As String) As List(Of String)
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim picker As New Timer With {.Interval = 1}
+        AddHandler picker.Tick, Sub()
+                                    Dim search = Application.OpenForms.OfType(Of WindowsApplication1.frmQuickSearch)().FirstOrDefault()
+                                    If search Is Nothing OrElse Not search.Visible Then Return
+                                    picker.Stop()
+                                    CType(search.GetType().GetProperty("ctxtSearch", flags).GetValue(search), Control).Text = code
+                                    Dim grid = CType(search.GetType().GetProperty("grdClients", flags).GetValue(search), DataGridView)
+                                    grid.CurrentCell = grid.Rows(0).Cells(0)
+                                    search.GetType().GetMethod("PickClient", flags).Invoke(search, Nothing)
+                                End Sub
+        picker.Start()
+        Try
+            Return LoginTests.Answering(Sub() screen.GetType().GetMethod("OnKeyDown", flags).Invoke(screen, {New KeyEventArgs(Keys.F10)}))
+        Finally
+            picker.Stop()
+        End Try
+    End Function
+
+    ''' <summary>ADDRMOD1 (entered through the client master's save, db/139) found with F10; Add frees its fields, and
+    ''' Save, on Yes, keeps its changed permanent and correspondence address (its L&amp;D part, the only one it has) in the
+    ''' client master's details and shows it again as kept, its change closed; the row is read back from the database.</summary>
+    <Fact>
+    Public Sub AddressChangeSavesAClientsAddress()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
+            Assert.True(ok)
+        End Using
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As WindowsApplication1.frmAddressChangeMaster = Nothing
+        Try
+            LoginTests.Answering(Sub()
+                                     menu.Show()
+                                     CType(menu.GetType().GetProperty("mnuAddressMast", flags).GetValue(menu), DevExpress.XtraBars.BarItem).PerformClick()
+                                     Application.DoEvents()
+                                     screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmAddressChangeMaster)().Single()
+                                 End Sub)
+            Dim field = Function(name As String) CType(screen.GetType().GetProperty(name, flags).GetValue(screen), DevExpress.XtraEditors.TextEdit)
+            Dim toolbar = Function(name As String) AdminUtilitiesTests.AnsweringYes(Sub() CType(screen.GetType().GetProperty("brMainMenu", flags).GetValue(screen), DevExpress.XtraBars.BarManager).Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick())
+            Dim found = AddressQuickSearch(screen, "ADDRMOD1")
+            Assert.True("ADDRMOD1" = field("ctxtclientcode").Text, String.Join(" | ", found))
+            Assert.False(field("ctxtGenpermline1").Enabled)
+
+            Assert.Empty(toolbar("Add"))
+            Assert.True(field("ctxtGenpermline1").Enabled)
+            field("ctxtGenpermline1").EditValue = "7 RIVER SIDE"
+            field("ctxtGenpermcity").EditValue = "NASHIK"
+            field("ctxtGenpermpin").EditValue = "422001"
+            field("ctxtGencorreline1").EditValue = "9 HILL TOP"
+            field("ctxtGencorrecity").EditValue = "PUNE"
+            Dim saved = toolbar("Save")
+            Assert.True(saved.Any(Function(m) m.Contains("Do you want to save this Record?")) AndAlso saved.Any(Function(m) m.Contains("Save Successfully")), String.Join(" | ", saved))
+            Assert.False(field("ctxtGenpermline1").Enabled)
+            Assert.Equal("7 RIVER SIDE", field("ctxtGenpermline1").Text)
+
+            Dim row = OtherMastersTests.Rows("select d.cclientaddress1, d.cclientcity, d.cclientpin, d.ccorrosaddress1, d.ccorroscity, d.cmobilenumber from zensatro.tblcldetails d" &
+                                             " join zensatro.tblclmast m on m.ncommonclientnumber = d.ncommonclientnumber where m.cclientcode = 'ADDRMOD1'").Rows.Cast(Of DataRow)().Single()
+            Assert.Equal({"7 RIVER SIDE", "NASHIK", "422001", "9 HILL TOP", "PUNE", "9800001391"}, row.ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Finally
+            ReportsTests.Execute("update zensatro.tblcldetails set cclientaddress1 = null, cclientcity = null, cclientpin = null, ccorrosaddress1 = null, ccorroscity = null" &
+                                 " where ncommonclientnumber = (select ncommonclientnumber from zensatro.tblclmast where cclientcode = 'ADDRMOD1')")
             LoginTests.Answering(Sub()
                                      If screen IsNot Nothing Then screen.Dispose()
                                      menu.Dispose()
