@@ -111,8 +111,9 @@ Partial Public Class frmAddressChangeMaster
         clsmnu.LD_EnableDisableToolBar(brMainMenu, "Edit")
     End Sub
 
-    ' Exit closes the screen.
+    ' Exit closes the screen and gives its menu item back.
     Private Sub CloseScreen() Handles Me.cmdexit_Click
+        Menu.Enabled = True
         Close()
     End Sub
 

@@ -80,23 +80,19 @@ Partial Public Class ClientModificationTests
         End Try
     End Function
 
-    ''' <summary>ADDRMOD1 (entered through the client master's save, db/139) found with F10; Add frees its fields, and
-    ''' Save, on Yes, keeps its changed permanent and correspondence address (its L&amp;D part, the only one it has) in the
-    ''' client master's details and shows it again as kept, its change closed; the row is read back from the database.</summary>
+    ''' <summary>ADDRMOD1 (entered through the client master's save, db/139) found with F10; Add frees its fields; Save
+    ''' refuses a second address line without a first and, on Yes, keeps its changed permanent and correspondence
+    ''' address (its L&amp;D part, the only one it has) in the client master's details and shows it again as kept, its
+    ''' change closed; the row is read back from the database; Exit closes the screen.</summary>
     <Fact>
     Public Sub AddressChangeSavesAClientsAddress()
-        Using login As New WindowsApplication1.frmLogin()
-            Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
-            Assert.True(ok)
-        End Using
         Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-        Dim menu As New WindowsApplication1.frmMenu()
+        Dim menu = InstLoggedInMenu()
+        Dim button = CType(menu.GetType().GetProperty("mnuAddressMast", flags).GetValue(menu), DevExpress.XtraBars.BarItem)
         Dim screen As WindowsApplication1.frmAddressChangeMaster = Nothing
         Try
             LoginTests.Answering(Sub()
-                                     menu.Show()
-                                     CType(menu.GetType().GetProperty("mnuAddressMast", flags).GetValue(menu), DevExpress.XtraBars.BarItem).PerformClick()
+                                     button.PerformClick()
                                      Application.DoEvents()
                                      screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmAddressChangeMaster)().Single()
                                  End Sub)
@@ -108,6 +104,11 @@ Partial Public Class ClientModificationTests
 
             Assert.Empty(toolbar("Add"))
             Assert.True(field("ctxtGenpermline1").Enabled)
+            ' A second line with no first one is refused with the save's own message, and the change stays open.
+            field("ctxtGenpermline2").EditValue = "NEAR GATE"
+            Assert.Contains("Enter Line 1 of Address", toolbar("Save"))
+            Assert.True(field("ctxtGenpermline1").Enabled)
+            field("ctxtGenpermline2").EditValue = ""
             field("ctxtGenpermline1").EditValue = "7 RIVER SIDE"
             field("ctxtGenpermcity").EditValue = "NASHIK"
             field("ctxtGenpermpin").EditValue = "422001"
@@ -121,13 +122,18 @@ Partial Public Class ClientModificationTests
             Dim row = OtherMastersTests.Rows("select d.cclientaddress1, d.cclientcity, d.cclientpin, d.ccorrosaddress1, d.ccorroscity, d.cmobilenumber from zensatro.tblcldetails d" &
                                              " join zensatro.tblclmast m on m.ncommonclientnumber = d.ncommonclientnumber where m.cclientcode = 'ADDRMOD1'").Rows.Cast(Of DataRow)().Single()
             Assert.Equal({"7 RIVER SIDE", "NASHIK", "422001", "9 HILL TOP", "PUNE", "9800001391"}, row.ItemArray.Select(Function(v) CStr(v)).ToArray())
+
+            ' Exit closes the screen and gives the menu item back.
+            toolbar("Exit")
+            Assert.True(screen.IsDisposed)
+            Assert.True(button.Enabled)
         Finally
             ReportsTests.Execute("update zensatro.tblcldetails set cclientaddress1 = null, cclientcity = null, cclientpin = null, ccorrosaddress1 = null, ccorroscity = null" &
                                  " where ncommonclientnumber = (select ncommonclientnumber from zensatro.tblclmast where cclientcode = 'ADDRMOD1')")
-            LoginTests.Answering(Sub()
-                                     If screen IsNot Nothing Then screen.Dispose()
-                                     menu.Dispose()
-                                 End Sub)
+            For Each x In menu.MdiChildren
+                x.Dispose()
+            Next
+            button.Enabled = True
         End Try
     End Sub
 
