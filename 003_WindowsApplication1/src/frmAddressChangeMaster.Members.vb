@@ -8,7 +8,8 @@ Partial Public Class frmAddressChangeMaster
     Public Delegate Sub CustomEvent4EventHandler()
     Public Delegate Sub CustomEvent5EventHandler()
     Public Delegate Sub CustomEvent6EventHandler()
-    ' The toolbar events the form's ItemClick (frmAddressChangeMaster.8) raises; no piece handles them.
+    ' The toolbar events the form's ItemClick (frmAddressChangeMaster.8) raises: Add and Exit are handled below, the
+    ' others by no piece.
     Private Event cmdAdd_Click()
     Private Event cmdCancel_Click()
     Private Event cmdRefresh_Click()
@@ -17,7 +18,7 @@ Partial Public Class frmAddressChangeMaster
     ' The save (frmAddressChangeMaster.6) handles it.
     Private Event SaveClick()
 
-    ' The menu item that opens the screen (IMenuDetails); frmAddressChangeMaster.4, which waits, enables it again as the
+    ' The menu item that opens the screen (IMenuDetails); Exit (and frmAddressChangeMaster.4, which waits) enables it again as the
     ' screen closes.
     Public ReadOnly Property Menu As DevExpress.XtraBars.BarButtonItem Implements IMenuDetails.Menu
         Get
