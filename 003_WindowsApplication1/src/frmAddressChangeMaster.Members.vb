@@ -18,8 +18,8 @@ Partial Public Class frmAddressChangeMaster
     ' The save (frmAddressChangeMaster.6) handles it.
     Private Event SaveClick()
 
-    ' The menu item that opens the screen (IMenuDetails); Exit (and frmAddressChangeMaster.4, which waits) enables it again as the
-    ' screen closes.
+    ' The menu item that opens the screen (IMenuDetails); Exit (and frmAddressChangeMaster.4, which waits) enables it
+    ' again as the screen closes.
     Public ReadOnly Property Menu As DevExpress.XtraBars.BarButtonItem Implements IMenuDetails.Menu
         Get
             Return frmMenu.mnuAddressMast
