@@ -1,6 +1,13 @@
 Partial Class frmClientVerify
     Inherits DevExpress.XtraEditors.XtraForm
 
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.

@@ -77,7 +77,7 @@ Partial Public Class frmClientVerify
             .ValueChecked = 1D
             .ValueUnchecked = 0D
             .ValueGrayed = 0D
-            .NullStyle = Controls.StyleIndeterminate.Unchecked
+            .NullStyle = DevExpress.XtraEditors.Controls.StyleIndeterminate.Unchecked
 
             .NullText = 0D
         End With

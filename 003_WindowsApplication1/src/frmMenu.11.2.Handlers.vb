@@ -30,24 +30,6 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub clverifyforretransm_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles clverifyforretransm.ItemClick
-        Dim lcmenuname As String = "Transmittedclientverify"
-        Dim lcformName As String = "Modified Client Verification"
-        Dim lcview As Boolean
-
-        lcview = CheckRole(lcmenuname, lcformName)
-        If lcview = False Then
-            Exit Sub
-        Else
-            Call MainformDisplay()
-            frmClientVerify.MdiParent = Me
-            VerifyInfi.Enabled = False
-            frmClientVerify.gcVerifyoption = "Modified Client Verify"
-            frmClientVerify.Show()
-            clverifyforretransm.Enabled = False
-        End If
-    End Sub
-
     Private Sub mnuImpdpb9_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpdpb9.ItemClick
         Dim lcmenuname As String = "Importcdsldpb9"
         Dim lcformName As String = "BO Details DPS9"

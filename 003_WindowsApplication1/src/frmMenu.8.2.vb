@@ -9,6 +9,43 @@ Imports System.Data.SqlClient
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private Sub VerifyInfi_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles VerifyInfi.ItemClick
+        lcCheckConnect = checkconnection()
+        If lcCheckConnect = "Y" Then
+            ' The connection test runs before Check_Checker, so a failed login never reaches it.
+            If Check_Checker("V", "N"c) = True Then
+                MainformDisplay()
+                frmClientVerify.MdiParent = Me
+                frmClientVerify.Show()
+                ' The retransmit-verify entry is disabled too while the verify screen is open.
+                VerifyInfi.Enabled = False
+                ' Items opening a default form instance are disabled after Show, so a second click
+                ' cannot open the same instance again.
+                clverifyforretransm.Enabled = False
+            End If
+        End If
+
+    End Sub
+
+    Private Sub mnuClientUnverify_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuClientUnverify.ItemClick
+        Dim prole As String = "Clientunverify"
+        Dim pchoice As String = ""
+        ' The role check comes first, so users without the role never trigger a connection
+        ' attempt.
+        If Checkrole(prole, pchoice) = False Then Exit Sub
+        lcCheckConnect = checkconnection()
+        If lcCheckConnect = "Y" Then
+            If Check_Checker("U", "N"c) = True Then
+                MainformDisplay()
+                frmClientUnverify.MdiParent = Me
+                frmClientUnverify.Show()
+
+                mnuClientUnverify.Enabled = False
+                mnuClientUnverifyRetransmit.Enabled = False
+            End If
+        End If
+    End Sub
+
     Private Sub cdslpoa_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles cdslpoa.ItemClick
         MainformDisplay()
         frmMasterPOA.MdiParent = Me

@@ -23,7 +23,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public ReadOnly Property Columns As New GridColumnCollection
         Public ReadOnly Property SortInfo As New GridColumnSortInfoCollection
         Public ReadOnly Property OptionsBehavior As New ColumnViewOptionsBehavior
-        Public ReadOnly Property OptionsSelection As New OptionsSelection
+        Public ReadOnly Property OptionsSelection As New GridOptionsSelection
         Public ReadOnly Property OptionsView As New OptionsView
         Public ReadOnly Property OptionsCustomization As New OptionsCustomization
         Public ReadOnly Property OptionsFind As New OptionsFind

@@ -180,7 +180,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property AllowFixedGroups As DefaultBoolean
     End Class
 
-    Public Class OptionsSelection
+    Public Class GridOptionsSelection
         Public Property MultiSelect As Boolean
         Public Property MultiSelectMode As GridMultiSelectMode
         Public Property EnableAppearanceFocusedCell As Boolean = True
