@@ -1,7 +1,7 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
 ' project's SQL needs: ":name" binds, a quoted name in capitals (the unquoted name), "(+)" outer joins, LISTAGG … WITHIN GROUP,
-' TABLE(CAST(MULTISET(SELECT LEVEL FROM DUAL CONNECT BY LEVEL <= n) AS type)) (the numbers 1 to n as column_value), PIVOT, a subquery in FROM without a name, '' as a DECODE default or a selected column is NULL, sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
+' TABLE(CAST(MULTISET(SELECT LEVEL FROM DUAL CONNECT BY LEVEL <= n) AS type)) (the numbers 1 to n as column_value), PIVOT, a subquery in FROM without a name, '' as a DECODE default, an NVL fallback or a selected column is NULL, a whole number selected as a column is a NUMBER (Decimal, as Oracle gives it), sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
 ' (every link points at this database: table@link names the table in the schema of the link's user, user_db_links) and the names of packaged procedures. String
 ' literals, other quoted names and comments are left as they are.
 Imports System.Text
@@ -12,7 +12,7 @@ Namespace Oracle.ManagedDataAccess.Client
         Private ReadOnly Masked As New Regex(ChrW(1) & "(\d+)" & ChrW(2))
         Private ReadOnly Bind As New Regex("(?<![:\w]):([A-Za-z_][\w$#]*|\d+)")
         ' The first rewrite sends TRIM(x) as btrim(x), which db/120 also gives for a number or a date, as Oracle trims those;
-        ' MINUS is PostgreSQL's EXCEPT; the last parts a number from a word written right after it ("= 2and"), as Oracle reads them apart.
+        ' MINUS is PostgreSQL's EXCEPT; a whole number selected as a column is numeric; the last parts a number from a word written right after it ("= 2and"), as Oracle reads them apart.
         Private ReadOnly Rewrites As (Pattern As Regex, Replacement As String)() = {
             (New Regex("(?<![\w.$#])TRIM\s*\((?!\s*(LEADING|TRAILING|BOTH)\b)", RegexOptions.IgnoreCase), "btrim("),
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.NEXTVAL\b(?:@[A-Za-z_][\w$#]*)?", RegexOptions.IgnoreCase), "nextval('$1')"),
@@ -21,6 +21,7 @@ Namespace Oracle.ManagedDataAccess.Client
             (New Regex("(?<![\w.])ROWNUM\s*>\s*0\b", RegexOptions.IgnoreCase), "1 = 1"),
             (New Regex("(?<![\w.$#])MINUS(?![\w$#])", RegexOptions.IgnoreCase), "EXCEPT"),
             (New Regex("(?<=[\w$#""])@\s*[A-Za-z_][\w$#]*"), ""),
+            (New Regex("(?<=(?:\bSELECT(?:\s+DISTINCT)?|,)\s*)(\d+)(?=\s+AS\b)", RegexOptions.IgnoreCase), "$1::numeric"),
             (New Regex("(?<![\w.$#:])(\d+(?:\.\d+)?)(?=(?![eE]\d)[A-Za-z_])"), "$1 ")}
         Private ReadOnly RownumLimit As New Regex("(?<![\w.])ROWNUM\s*(<=|<|=)\s*(\d+)", RegexOptions.IgnoreCase)
         Private ReadOnly Rownum As New Regex("(?<![\w.])ROWNUM\b", RegexOptions.IgnoreCase)
@@ -56,10 +57,10 @@ Namespace Oracle.ManagedDataAccess.Client
         ''' <summary>A subquery right after FROM or JOIN, and what may follow one that has no name.</summary>
         Private ReadOnly SubqueryStart As New Regex("\b(FROM|JOIN)\s*\(\s*SELECT\b", RegexOptions.IgnoreCase)
         Private ReadOnly AfterUnnamed As New Regex("^\s*($|[),;]|(WHERE|GROUP|ORDER|HAVING|UNION|INTERSECT|MINUS|EXCEPT|CONNECT|START|JOIN|LEFT|RIGHT|INNER|CROSS|FULL|ON|FOR)\b)", RegexOptions.IgnoreCase)
-        ''' <summary>A literal given as DECODE's default (its last argument) or selected as a column ('' AS name): an
+        ''' <summary>A literal given as DECODE's default (its last argument), as NVL's fallback or selected as a column ('' AS name): an
         ''' empty one is NULL, as Oracle takes ''.</summary>
         Private ReadOnly EmptyValues As Regex() = {
-            New Regex("(\bDECODE\s*\([^()]*(?:\([^()]*\)[^()]*)*,\s*)" & ChrW(1) & "(\d+)" & ChrW(2) & "(?=\s*\))", RegexOptions.IgnoreCase),
+            New Regex("(\b(?:DECODE|NVL)\s*\([^()]*(?:\([^()]*\)[^()]*)*,\s*)" & ChrW(1) & "(\d+)" & ChrW(2) & "(?=\s*\))", RegexOptions.IgnoreCase),
             New Regex("()" & ChrW(1) & "(\d+)" & ChrW(2) & "(?=\s+AS\b)", RegexOptions.IgnoreCase)}
 
         ''' <summary>

@@ -36,4 +36,69 @@ Public Class VerifyTransmitTests
         End Try
     End Sub
 
+    ''' <summary>Picks the account type as the user does (leaving the look-up enables Refresh) and clicks Refresh.</summary>
+    Private Shared Function Refreshed(screen As Form, accountType As Integer) As List(Of String)
+        Dim type = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcctType")
+        Return OtherMastersTests.Doing(Sub()
+                                           type.EditValue = accountType
+                                           GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(type, {New System.ComponentModel.CancelEventArgs()})
+                                           Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
+                                       End Sub)
+    End Function
+
+    Private Shared Function Status(client As String) As String
+        Return CStr(OtherMastersTests.Rows("select cclientstatus from tblclmast where cclientcode = '" & client & "'").Rows(0)(0))
+    End Function
+
+    ''' <summary>
+    ''' Client Verify lists the L&amp;D clients entered through the client master; the one ticked is verified: its file
+    ''' goes by FTP to the import folder and SP_CLIENTVERIFY marks it V, so Refresh no longer lists it.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientVerifyVerifiesTheTickedClient()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = OtherMastersTests.Opened("VerifyInfi", "frmClientVerify")
+            Dim screen = opened.Screen
+            Try
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwVerifyClient")
+                Dim listed = Refreshed(screen, 1)
+                Dim row = grid.LocateByValue("CCLIENTCODE", "VT14001")
+                Assert.True(row >= 0, String.Join("|", listed))
+                Assert.True(listed.Count = 0, String.Join(" ||| ", listed.Select(Function(m) m.Substring(0, Math.Min(m.Length, 300)))))
+                grid.SetRowCellValue(row, "NVERIFY", 1D)
+                Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+                Assert.Contains("clientverify.csv", ftp.Received)
+                Assert.Contains(saved, Function(m) m.Contains("1 Record(s) Verified"))
+                Assert.Equal("V", Status("VT14001"))
+                Assert.True(grid.LocateByValue("CCLIENTCODE", "VT14001") < 0)
+            Finally
+                Leave(opened)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Client Unverify lists the verified clients; the one ticked goes back to entered (A) through SP_CLIENTUNVERIFY.</summary>
+    <Fact>
+    Public Sub ClientUnverifyGivesTheTickedClientBack()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = OtherMastersTests.Opened("mnuClientUnverify", "frmClientUnverify")
+            Dim screen = opened.Screen
+            Try
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwUnVerifyClient")
+                Dim listed = Refreshed(screen, 1)
+                Dim row = grid.LocateByValue("CCLIENTCODE", "VT14003")
+                Assert.True(row >= 0, String.Join("|", listed))
+                Assert.True(listed.Count = 0, String.Join(" ||| ", listed.Select(Function(m) m.Substring(0, Math.Min(m.Length, 300)))))
+                grid.SetRowCellValue(row, "NUNVERIFY", 1D)
+                grid.SetRowCellValue(row, "NSTATUS", 1D)
+                Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+                Assert.Contains("clientunverify.csv", ftp.Received)
+                Assert.Contains(saved, Function(m) m.Contains("1 Record(s) Unverified"))
+                Assert.Equal("A", Status("VT14003"))
+            Finally
+                Leave(opened)
+            End Try
+        End Using
+    End Sub
+
 End Class
