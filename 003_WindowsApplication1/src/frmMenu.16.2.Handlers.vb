@@ -127,23 +127,6 @@ Partial Public Class frmMenu
         mnuUploadDocuments.Enabled = False
     End Sub
 
-    Private Sub mnuVerifyTransmit_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuVerifyTransmit.ItemClick
-        ' frmClientVerifyTransmit is shared with the re-verify item. Each item writes its own
-        ' option text before Show.
-        frmClientVerifyTransmit.MdiParent = Me
-        frmClientVerifyTransmit.pcImpexpOption = "VerifyUnverifyTransmit"
-        frmClientVerifyTransmit.Show()
-        mnuVerifyTransmit.Enabled = False
-    End Sub
-
-    Private Sub mnuReVerifyReTransmit_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuReVerifyReTransmit.ItemClick
-        ' This item writes the re-verify option on the same shared instance.
-        frmClientVerifyTransmit.MdiParent = Me
-        frmClientVerifyTransmit.pcImpexpOption = "ReVerifyReUnverifyReTransmit"
-        frmClientVerifyTransmit.Show()
-        mnuReVerifyReTransmit.Enabled = False
-    End Sub
-
     Private Sub mnuEmailReport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEmailReport.ItemClick
         FrmEmail_Entry.MdiParent = Me
         FrmEmail_Entry.Show()

@@ -423,6 +423,17 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         Public Property CollapsePanel As SplitCollapsePanel
+        Private _panel1 As SplitGroupPanel
+        ''' <summary>The first panel's content (its MinSize is the container's Panel1MinSize).</summary>
+        Public Shadows ReadOnly Property Panel1 As SplitGroupPanel
+            Get
+                If _panel1 Is Nothing Then
+                    _panel1 = New SplitGroupPanel With {.Dock = DockStyle.Fill, .Owner = Me, .First = True}
+                    MyBase.Panel1.Controls.Add(_panel1)
+                End If
+                Return _panel1
+            End Get
+        End Property
         Private _panel2 As SplitGroupPanel
         ''' <summary>The second panel's content (its MinSize is the container's Panel2MinSize).</summary>
         Public Shadows ReadOnly Property Panel2 As SplitGroupPanel
@@ -439,15 +450,21 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A panel of a split container.</summary>
     Public Class SplitGroupPanel
         Inherits Panel
+        Implements ISupportInitialize
         Friend Owner As SplitContainerControl
+        Friend First As Boolean
         Public Property MinSize As Integer
             Get
-                Return Owner.Panel2MinSize
+                Return If(First, Owner.Panel1MinSize, Owner.Panel2MinSize)
             End Get
             Set(value As Integer)
-                Owner.Panel2MinSize = value
+                If First Then Owner.Panel1MinSize = value Else Owner.Panel2MinSize = value
             End Set
         End Property
+        Private Sub InitBegin() Implements ISupportInitialize.BeginInit
+        End Sub
+        Private Sub InitEnd() Implements ISupportInitialize.EndInit
+        End Sub
     End Class
 
     ''' <summary>A panel that scrolls its content.</summary>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The client verification screens (group A2-verify-transmit, its verify and unverify part) as frmMenu opens them for
+' The client verification screens (group A2-verify-transmit, its verify, unverify and verify-transmit part) as frmMenu opens them for
 ' the seeded user after the HO login, against the local database (db/start.sh, db/140_verify_transmit.sql). Needs an
 ' X display.
 Public Class VerifyTransmitTests
@@ -25,6 +25,8 @@ Public Class VerifyTransmitTests
     <InlineData("clverifyforretransm", "frmClientVerify", "Modified Client Verify")>
     <InlineData("mnuClientUnverify", "frmClientUnverify", "")>
     <InlineData("mnuClientUnverifyRetransmit", "frmClientUnverify", "")>
+    <InlineData("mnuVerifyTransmit", "frmClientVerifyTransmit", "Verify / Unverify Exported Clients")>
+    <InlineData("mnuReVerifyReTransmit", "frmClientVerifyTransmit", "Verify / Unverify Exported Clients")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String, caption As String)
         Dim opened = OtherMastersTests.Opened(item, screen)
         Try
