@@ -11,7 +11,11 @@ Partial Class FrmClVerify
         MyBase.Dispose(disposing)
     End Sub
 
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents PdfViewer1 As DevExpress.XtraPdfViewer.PdfViewer
+
     'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
