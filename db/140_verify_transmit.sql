@@ -63,3 +63,8 @@ INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, c
 (14001, 'VT14001', 'SUNIL MEHTA', 'A', 1, 'CCMADMIN', 'N'),
 (14002, 'VT14002', 'REKHA NAIR', 'A', 1, 'CCMADMIN', 'N'),
 (14003, 'VT14003', 'ARUN PILLAI', 'V', 1, 'CCMADMIN', 'N');
+-- A transmitted client modified since (form status U), waiting for verification before its retransmission.
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, cclientstatus, naccounttype, cmaker,
+    centryfrominward, cformstatus, cmodifyuser, dmodifieddate) VALUES
+(14004, 'VT14004', 'MEENA IYER', 'T', 1, 'CCMADMIN', 'N', 'U', 'CCMADMIN', current_date);
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cterminalid, cfirmnumber) VALUES (14004, 'UCC14004', 'F01');

@@ -67,12 +67,51 @@ Public Class VerifyTransmitTests
                 Dim row = grid.LocateByValue("CCLIENTCODE", "VT14001")
                 Assert.True(row >= 0, String.Join("|", listed))
                 Assert.True(listed.Count = 0, String.Join(" ||| ", listed.Select(Function(m) m.Substring(0, Math.Min(m.Length, 300)))))
+                Dim none = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+                Assert.Equal({"No Records found to save"}, none)
                 grid.SetRowCellValue(row, "NVERIFY", 1D)
                 Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
                 Assert.Contains("clientverify.csv", ftp.Received)
                 Assert.Contains(saved, Function(m) m.Contains("1 Record(s) Verified"))
                 Assert.Equal("V", Status("VT14001"))
                 Assert.True(grid.LocateByValue("CCLIENTCODE", "VT14001") < 0)
+            Finally
+                Leave(opened)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A client modified after its transmission: Client Verify for Retransmit lists it among the modifications of the
+    ''' day (not the entered clients) and verifies it; Client Unverify for Retransmission lists only such verified
+    ''' modifications and gives it back its transmitted status (T).
+    ''' </summary>
+    <Fact>
+    Public Sub ModifiedClientIsVerifiedForRetransmitAndUnverifiedBack()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = OtherMastersTests.Opened("clverifyforretransm", "frmClientVerify")
+            Try
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(opened.Screen, "grVwVerifyClient")
+                Dim listed = Refreshed(opened.Screen, 1)
+                Dim row = grid.LocateByValue("CCLIENTCODE", "VT14004")
+                Assert.True(row >= 0, String.Join("|", listed))
+                Assert.True(grid.LocateByValue("CCLIENTCODE", "VT14002") < 0)
+                Assert.Equal("UCC14004", CStr(grid.GetRowCellValue(row, "CTERMINALID")))
+                grid.SetRowCellValue(row, "NVERIFY", 1D)
+                OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(opened.Screen, "cmdSave").PerformClick())
+                Assert.Equal("V", Status("VT14004"))
+            Finally
+                Leave(opened)
+            End Try
+            opened = OtherMastersTests.Opened("mnuClientUnverifyRetransmit", "frmClientUnverify")
+            Try
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(opened.Screen, "grVwUnVerifyClient")
+                Refreshed(opened.Screen, 1)
+                Assert.Equal({"VT14004"}, Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "CCLIENTCODE"))).ToArray())
+                grid.SetRowCellValue(0, "NUNVERIFY", 1D)
+                grid.SetRowCellValue(0, "NSTATUS", 1D)
+                OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(opened.Screen, "cmdSave").PerformClick())
+                Assert.Equal("T", Status("VT14004"))
             Finally
                 Leave(opened)
             End Try
