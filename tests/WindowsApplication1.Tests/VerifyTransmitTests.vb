@@ -118,6 +118,23 @@ Public Class VerifyTransmitTests
         End Using
     End Sub
 
+    ''' <summary>On a Branch login Client Verify lists the entered clients through the service's host.</summary>
+    <Fact>
+    Public Sub ClientVerifyListsThroughTheServiceOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("VerifyInfi", "frmClientVerify", branch:=True)
+                Dim listed = Refreshed(opened.Screen, 1)
+                Assert.True(Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(opened.Screen, "grVwVerifyClient").LocateByValue("CCLIENTCODE", "VT14002") >= 0, String.Join("|", listed))
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>Client Unverify lists the verified clients; the one ticked goes back to entered (A) through SP_CLIENTUNVERIFY.</summary>
     <Fact>
     Public Sub ClientUnverifyGivesTheTickedClientBack()
