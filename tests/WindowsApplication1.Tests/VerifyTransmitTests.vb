@@ -11,8 +11,8 @@ Public Class VerifyTransmitTests
     End Function
 
     ''' <summary>Closes the screen and gives back the menu items its handler disabled (both items of the screen).</summary>
-    Private Shared Sub Leave(opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem))
-        Dim menu = opened.Screen.MdiParent
+    Private Shared Sub Leave(opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem), Optional menu As Form = Nothing)
+        menu = If(menu, opened.Screen.MdiParent)
         OtherMastersTests.Leave(opened)
         For Each item In {"VerifyInfi", "clverifyforretransm", "mnuClientUnverify", "mnuClientUnverifyRetransmit"}
             CType(menu.GetType().GetProperty(item, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(menu), DevExpress.XtraBars.BarItem).Enabled = True
@@ -35,6 +35,24 @@ Public Class VerifyTransmitTests
             If caption <> "" Then Assert.Equal(caption, opened.Screen.Text)
         Finally
             Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Exit asks first, then closes the screen and gives back both of its menu items.</summary>
+    <Theory>
+    <InlineData("VerifyInfi", "frmClientVerify", "clverifyforretransm")>
+    <InlineData("mnuClientUnverifyRetransmit", "frmClientUnverify", "mnuClientUnverify")>
+    Public Sub ExitClosesTheScreenAndGivesItsItemsBack(item As String, screen As String, other As String)
+        Dim opened = OtherMastersTests.Opened(item, screen)
+        Dim menu = opened.Screen.MdiParent
+        Try
+            Dim asked = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(opened.Screen, "cmdExit").PerformClick())
+            Assert.Equal({"Do You Want To Exit"}, asked)
+            Assert.False(opened.Screen.Visible)
+            Assert.True(opened.Button.Enabled)
+            Assert.True(CType(menu.GetType().GetProperty(other, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(menu), DevExpress.XtraBars.BarItem).Enabled)
+        Finally
+            Leave(opened, menu)
         End Try
     End Sub
 
