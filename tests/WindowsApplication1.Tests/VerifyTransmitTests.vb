@@ -99,6 +99,29 @@ Public Class VerifyTransmitTests
         End Using
     End Sub
 
+    ''' <summary>A client rejected with a reason stays entered and is listed again with its reason.</summary>
+    <Fact>
+    Public Sub ClientVerifyRejectKeepsTheClientWithItsReason()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = OtherMastersTests.Opened("VerifyInfi", "frmClientVerify")
+            Try
+                Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(opened.Screen, "grVwVerifyClient")
+                Refreshed(opened.Screen, 1)
+                Dim row = grid.LocateByValue("CCLIENTCODE", "VT14002")
+                grid.SetRowCellValue(row, "NREJECT", 1D)
+                grid.SetRowCellValue(row, "NREASONCODE", "92")
+                grid.SetRowCellValue(row, "CREASON", "SIGNATURE MISSING")
+                Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(opened.Screen, "cmdSave").PerformClick())
+                Assert.Contains(saved, Function(m) m.Contains("0 Record(s) Verified, 1 Rejected"))
+                Assert.Equal("A", Status("VT14002"))
+                row = grid.LocateByValue("CCLIENTCODE", "VT14002")
+                Assert.Equal("SIGNATURE MISSING", CStr(grid.GetRowCellValue(row, "CREASON")))
+            Finally
+                Leave(opened)
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>
     ''' A client modified after its transmission: Client Verify for Retransmit lists it among the modifications of the
     ''' day (not the entered clients) and verifies it; Client Unverify for Retransmission lists only such verified
