@@ -543,4 +543,37 @@ Partial Class frmClientfranking
         Me.PerformLayout()
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents gcDocumentProofDetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcConClientFranking As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwClientFranking As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
+    Friend WithEvents BarMainMenu As DevExpress.XtraBars.Bar
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents imgClientfranking As DevExpress.Utils.ImageCollection
+    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents pnGrid As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pnDetails As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents CCLIENTCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCLIENTNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents DSENDDATE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents DRECEIVEDDATE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents DAGREMENTDATE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepSendDate As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents RepRecdDate As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents RepAgreementDate As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents NCOMMONCLIENTNUMBER As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents grpDateDetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ddpFormEntryDateTo As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpFormEntryDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblEntireDate As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents nchkEntireDate As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblTo As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblFormEntryDate As DevExpress.XtraEditors.LabelControl
 End Class

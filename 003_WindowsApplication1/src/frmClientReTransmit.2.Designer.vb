@@ -59,4 +59,29 @@ Partial Class frmClientReTransmit
     Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents cmdExcel As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents cmdSave As DevExpress.XtraEditors.SimpleButton
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ctxtMaker As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grConReTransmit As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwReTransmit As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CCLIENTCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCLIENTNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCHK1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryTransmit As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents Status As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents commonno As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Actype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Tdate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents picCDSLBoSignature As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents PanelControl7 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl6 As DevExpress.XtraEditors.PanelControl
 End Class

@@ -56,4 +56,28 @@ Partial Class frmClientTransmit
     Friend WithEvents cmdJvTransfer As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Transmit As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents grConTransmit As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwTransmit As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CCLIENTCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCLIENTNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCHK1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Status As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents commonno As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Actype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Tdate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents SUCCESS As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents SplitContainerControl2 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents picCDSLBoSignature As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
 End Class

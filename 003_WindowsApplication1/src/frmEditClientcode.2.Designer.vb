@@ -168,4 +168,13 @@ Partial Class frmEditClientcode
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents grpChangeclcode As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ctxtOldclcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdChange As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ctxtNewclcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lbloldClCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblnewClCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents StyleController As DevExpress.XtraEditors.StyleController
 End Class

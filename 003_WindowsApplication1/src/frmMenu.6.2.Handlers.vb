@@ -2,17 +2,6 @@ Imports DevExpress.XtraBars
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuSendFranking_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuSendFranking.ItemClick
-        If Not Checkrole("SendFranking", "") Then Exit Sub
-        ' This is set only after the role check passes and before the franking form opens, so a
-        ' refused click leaves it unchanged.
-        pSendfrankingCalled = "Y"
-        MainformDisplay()
-        frmClientfranking.MdiParent = Me
-        frmClientfranking.Show()
-        mnuSendFranking.Enabled = False
-    End Sub
-
     Private Sub mnuCDSLImpBank_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCDSLImpBank.ItemClick
         If Not Checkrole("Importcdslbankcd10", "") Then Exit Sub
         MainformDisplay()

@@ -112,6 +112,17 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuSendFranking_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuSendFranking.ItemClick
+        If Not Checkrole("SendFranking", "") Then Exit Sub
+        ' This is set only after the role check passes and before the franking form opens, so a
+        ' refused click leaves it unchanged.
+        pSendfrankingCalled = "Y"
+        MainformDisplay()
+        frmClientfranking.MdiParent = Me
+        frmClientfranking.Show()
+        mnuSendFranking.Enabled = False
+    End Sub
+
     Private Sub mnuutibank_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuutibank.ItemClick
         MainformDisplay()
         frmUtiBankMast.MdiParent = Me

@@ -46,42 +46,6 @@ Partial Public Class frmMenu
         End If
     End Sub
 
-    Private Sub mnuClientRetransmit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuClientRetransmit.ItemClick
-        If Check_Checker("R", "N"c) = True Then
-            MainformDisplay()
-            frmClientReTransmit.MdiParent = Me
-            frmClientReTransmit.Show()
-            mnuClientRetransmit.Enabled = False
-        End If
-    End Sub
-
-    Private Sub Transmit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Transmit.ItemClick
-        lcCheckConnect = checkconnection()
-        If lcCheckConnect = "Y" Then
-            If Check_Checker("T", "N"c) = True Then
-                Dim prole As String = "CLIENTTRANSMIT"
-                Dim pchoice As String = ""
-                ' Here the role check follows the connection test, so connection error messages
-                ' appear even to users who lack the CLIENTTRANSMIT role.
-                If Checkrole(prole, pchoice) = False Then Exit Sub
-                frmClientTransmit.MdiParent = Me
-                MainformDisplay()
-                Transmit.Enabled = False
-                frmClientTransmit.Show()
-            End If
-        End If
-    End Sub
-
-    Private Sub mnuInitBatch_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInitBatch.ItemClick
-        Dim prole As String = "Reinitbatch"
-        Dim pchoice As String = ""
-        If Checkrole(prole, pchoice) = False Then Exit Sub
-        MainformDisplay()
-        frmReInitBatch.MdiParent = Me
-        frmReInitBatch.Show()
-        mnuInitBatch.Enabled = False
-    End Sub
-
     Private Sub menuclquery_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles menuclquery.ItemClick
 
         MainformDisplay()
@@ -112,19 +76,6 @@ Partial Public Class frmMenu
             frmScanDocument.MdiParent = Me
             frmScanDocument.Show()
         End If
-    End Sub
-
-    Private Sub mnuReceiveFranking_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuReceiveFranking.ItemClick
-        Dim prole As String = "ReceiveFranking"
-        Dim pchoice As String = ""
-        If Checkrole(prole, pchoice) = False Then Exit Sub
-
-        ' The franking mode global is reset to "N" before the shared franking form is shown.
-        pSendfrankingCalled = "N"
-        MainformDisplay()
-        frmClientfranking.MdiParent = Me
-        frmClientfranking.Show()
-        mnuReceiveFranking.Enabled = False
     End Sub
 
     Private Sub mnuEvlaliaWelcome_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEvlaliaWelcome.ItemClick

@@ -12,21 +12,6 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuEditClCode_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEditClCode.ItemClick
-        Dim lsrolle As String = "EDITCLIENTCODE"
-        Dim lsmenu As String = "Edit Client Code"
-        Dim llret As Boolean
-        ' The screen opens only when Checkrole returns True.
-        llret = Checkrole(lsrolle, lsmenu)
-        If llret = False Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        frmEditClientcode.MdiParent = Me
-        frmEditClientcode.Show()
-        mnuEditClCode.Enabled = False
-    End Sub
-
     Private Sub mnuFormtrackerfordispatch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerfordispatch.ItemClick
 
         MainformDisplay()

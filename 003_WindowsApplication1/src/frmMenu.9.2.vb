@@ -19,6 +19,21 @@ Partial Public Class frmMenu
         mnuCDSLCharges.Enabled = False
     End Sub
 
+    Private Sub mnuEditClCode_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEditClCode.ItemClick
+        Dim lsrolle As String = "EDITCLIENTCODE"
+        Dim lsmenu As String = "Edit Client Code"
+        Dim llret As Boolean
+        ' The screen opens only when Checkrole returns True.
+        llret = Checkrole(lsrolle, lsmenu)
+        If llret = False Then
+            Exit Sub
+        End If
+        MainformDisplay()
+        frmEditClientcode.MdiParent = Me
+        frmEditClientcode.Show()
+        mnuEditClCode.Enabled = False
+    End Sub
+
     Private Sub mnuutireport3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport3.ItemClick
         ' A new report form is created per click, so several report windows can be open together.
         ' pnMenuIndex selects the report and is set before Show.

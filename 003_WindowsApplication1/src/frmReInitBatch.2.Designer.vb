@@ -743,4 +743,50 @@ Partial Class frmReInitBatch
     Friend WithEvents CDPINTERNALREFERENCENO As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents pnlMiddle As DevExpress.XtraEditors.PanelControl
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents DxErrorProvider As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents DxValidationProvider As DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnlFooter As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grConNotAvailableForRein As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwNotAvailableForRein As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CNOTCLIENTCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CNOTCLIENTNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CNOTCLIENTBOID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CNOTDPINTERNALREFERENCENO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnlHeader As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GrpTeamLeaderDSTInformation As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents leBatchNo As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents chkSelectOption As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ccboAccountType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblBatchNo As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDPType As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblAcType As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents leDPID As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblTotalRecords As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdExcel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents imgInitializeBatch As DevExpress.Utils.ImageCollection
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtCKYCexportdate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents cmdImport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkImportFile As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnlImportFile As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grConAvailableForRein As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwAvailableForRein As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents vdff As DevExpress.XtraGrid.Views.Grid.GridView
 End Class

@@ -1,0 +1,76 @@
+-- Client transmit, retransmit, batch re-initialisation, client code change and franking (group A2-verify-transmit,
+-- its transmit half): the roles their menu items check, the account types their lookups list, the columns and
+-- procedures their SQL names, and a verified client waiting for transmission and one re-verified for retransmission.
+
+-- Roles the menu items check (Checkrole), each on its menu row; the seeded user holds them through DBA.
+INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, nmenuindex, croletype) VALUES
+(1411, 'CLIENTTRANSMIT', 'Client Transmit', 116, 'ADD'),
+(1412, 'REINITBATCH', 'Re-Initialize Batch', 457, 'ADD'),
+(1413, 'EDITCLIENTCODE', 'Edit Client Code', 458, 'EDIT'),
+(1414, 'SENDFRANKING', 'Send for Franking', 140, 'ADD'),
+(1415, 'RECEIVEFRANKING', 'Received from Franking', 141, 'ADD');
+
+-- The account types the transmit screens route on by their descriptions (the retransmit's Case labels): db/129's
+-- type 1 takes the name they give it.
+UPDATE zensatro.tblaccounttype SET caccountdesc = 'Trading Client' WHERE naccounttype = 1;
+INSERT INTO zensatro.tblaccounttype (naccounttype, caccountdesc)
+SELECT n, d FROM (VALUES (2, 'CDSL Client'), (3, 'CDSL and Trading Client'), (4, 'NSDL Client'),
+    (5, 'NSDL and Trading Client'), (6, 'CDSL and NSDL Client'), (7, 'Trading,CDSL,NSDL Client')) AS t(n, d)
+WHERE NOT EXISTS (SELECT 1 FROM zensatro.tblaccounttype a WHERE a.naccounttype = t.n);
+
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS crestricttransmit varchar(1) DEFAULT 'N',
+    ADD COLUMN IF NOT EXISTS cmodifyuser varchar(4000);
+ALTER TABLE zensatro.tblcdslcldetails ADD COLUMN IF NOT EXISTS daccountopeningdate date;
+ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS cclientboid varchar(4000),
+    ADD COLUMN IF NOT EXISTS daccountopeningdate date;
+CREATE TABLE IF NOT EXISTS zensatro.tblfranking (ncommonclientnumber numeric);
+ALTER TABLE zensatro.tblfranking ADD COLUMN IF NOT EXISTS dreceiveddate date;
+
+-- A client verified through the client master and waiting for transmission (form status V), and one unverified,
+-- modified and verified again (form status U) for retransmission, and an active client whose code is changed.
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, cformstatus,
+    crestricttransmit, cmaker, cchecker, dverifydate, dmodifieddate) VALUES
+(1411, 'TR1411', 'MEERA KULKARNI', 1, 'V', 'V', 'N', 'CCMADMIN', 'CCMADMIN', current_date, current_date),
+(1412, 'TR1412', 'ROHAN PATIL', 1, 'V', 'U', 'N', 'CCMADMIN', 'CCMADMIN', current_date, current_date),
+(1413, 'EC1413', 'SUNIL MORE', 1, 'A', 'V', 'N', 'CCMADMIN', 'CCMADMIN', current_date, current_date);
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode, cterminalid) VALUES
+(1411, 'HO', '', 'TR1411', 'T1'), (1412, 'HO', '', 'TR1412', 'T1'), (1413, 'HO', '', 'EC1413', 'T1');
+
+-- Transmit (iuact A) and retransmit (U): the screen's file of clients (code, name, ...), sent into the database's
+-- import folder, is read back line by line; each verified client it names is marked transmitted.
+CREATE SCHEMA IF NOT EXISTS pk_transmitld;
+GRANT USAGE ON SCHEMA pk_transmitld TO dba;
+CREATE PROCEDURE pk_transmitld.sp_transmit(OUT oresult varchar, iuact varchar, icldconnection varchar,
+    iccdslconnection varchar, icnsdlconnection varchar, icldthirdparty varchar, iccdslthirdparty varchar,
+    icnsdlthirdparty varchar, icfilename varchar, ictransmittedby varchar, icfiledir varchar,
+    icimportfilename1 varchar, icimportfilename2 varchar, icimportfilename3 varchar, icimportfilename4 varchar,
+    icimportfilename5 varchar, icdirectcdsl varchar, icdirectnsdl varchar, icbackoffcdsl varchar, icbackoffnsdl varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[]; n integer := 0; k integer;
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
+    UPDATE zensatro.tblclmast SET cclientstatus = 'T', ctransmittedby = upper(ictransmittedby),
+        dtransmitdate = localtimestamp, dfirsttransmitdate = coalesce(dfirsttransmitdate, localtimestamp)
+    WHERE cclientcode = btrim(r[1]) AND cclientstatus = 'V';
+    GET DIAGNOSTICS k = ROW_COUNT;
+    n := n + k;
+  END LOOP;
+  oresult := '99' || n || CASE WHEN iuact = 'U' THEN ' Record(s) Retransmitted Successfully'
+                               ELSE ' Record(s) Transmitted Successfully' END;
+END $$;
+
+-- Client code change: an active client's code becomes the new one, unless another client holds it.
+CREATE PROCEDURE zensatro.sp_editclientcode(OUT oresult varchar, icoldclientcode varchar,
+    incommonclientnumber numeric, icnewclientcode varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+BEGIN
+  IF EXISTS (SELECT 1 FROM zensatro.tblclmast WHERE cclientcode = icnewclientcode) THEN
+    oresult := '01Client Code ' || icnewclientcode || ' already exists';
+    RETURN;
+  END IF;
+  UPDATE zensatro.tblclmast SET cclientcode = icnewclientcode
+  WHERE ncommonclientnumber = incommonclientnumber AND cclientcode = icoldclientcode;
+  UPDATE zensatro.tblldcldetails SET cowncode = icnewclientcode
+  WHERE ncommonclientnumber = incommonclientnumber AND cowncode = icoldclientcode;
+  oresult := '99Client Code Changed Successfully';
+END $$;

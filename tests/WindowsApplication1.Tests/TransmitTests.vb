@@ -1,0 +1,117 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The client transmit screens (group A2-verify-transmit, its transmit half) as frmMenu opens them for the seeded user
+' after the HO login, against the local database (db/start.sh, db/141_client_transmit.sql). Needs an X display.
+Public Class TransmitTests
+    Private Shared Function Member(Of T)(screen As Form, name As String) As T
+        Return CType(OtherMastersTests.Member(screen, name), T)
+    End Function
+
+    ''' <summary>Picks the account type in the screen's lookup and leaves it, as the user does, which opens Refresh.</summary>
+    Private Shared Sub ChooseAccountType(screen As Form, type As Integer)
+        Dim lookup = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcctType")
+        lookup.EditValue = type
+        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lookup, {New System.ComponentModel.CancelEventArgs()})
+    End Sub
+
+    <Theory>
+    <InlineData("Transmit", "frmClientTransmit")>
+    <InlineData("mnuClientRetransmit", "frmClientReTransmit")>
+    <InlineData("mnuInitBatch", "frmReInitBatch")>
+    <InlineData("mnuEditClCode", "frmEditClientcode")>
+    <InlineData("mnuSendFranking", "frmClientfranking")>
+    <InlineData("mnuReceiveFranking", "frmClientfranking")>
+    Public Sub ScreenOpensFromItsMenuItem(item As String, screenName As String)
+        Dim opened = OtherMastersTests.Opened(item, screenName)
+        Try
+            Assert.True(opened.Screen.Visible)
+            Assert.False(opened.Button.Enabled)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Transmit: the verified client listed for its account type is ticked and saved; its line goes in a file sent to
+    ''' the server, whose transmit procedure reads it back and marks the client transmitted.
+    ''' </summary>
+    <Fact>
+    Public Sub VerifiedClientIsTransmitted()
+        Dim opened = OtherMastersTests.Opened("Transmit", "frmClientTransmit")
+        Dim screen = opened.Screen
+        Try
+            ChooseAccountType(screen, 1)
+            OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
+            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwTransmit")
+            Dim row = grid.LocateByValue("CCLIENTCODE", "TR1411")
+            Assert.True(row >= 0)
+            grid.SetRowCellValue(row, "CCHK1", 1D)
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim saved = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+                Assert.Contains(ftp.Received, Function(f) f.StartsWith("Transmit"))
+                Assert.Contains(saved, Function(text) text.Contains("1 Record(s) Transmitted Successfully"))
+            End Using
+            Assert.Equal("T", OtherMastersTests.Rows("select cclientstatus from tblclmast where cclientcode = 'TR1411'").Rows(0)(0))
+        Finally
+            ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode = 'TR1411'")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Transmit with no client ticked says so and sends nothing.</summary>
+    <Fact>
+    Public Sub TransmitWithNothingTickedSendsNothing()
+        Dim opened = OtherMastersTests.Opened("Transmit", "frmClientTransmit")
+        Dim screen = opened.Screen
+        Try
+            ChooseAccountType(screen, 1)
+            OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Assert.Contains("No Records Selected to Transmit", OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick()))
+                Assert.Empty(ftp.Received)
+            End Using
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Retransmit: the re-verified client is listed, its file sent and read back, and it is transmitted again.</summary>
+    <Fact>
+    Public Sub ReverifiedClientIsRetransmitted()
+        Dim opened = OtherMastersTests.Opened("mnuClientRetransmit", "frmClientReTransmit")
+        Dim screen = opened.Screen
+        Try
+            ChooseAccountType(screen, 1)
+            OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
+            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwReTransmit")
+            Assert.True(grid.LocateByValue("CCLIENTCODE", "TR1412") >= 0)
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim saved = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+                Assert.Contains(ftp.Received, Function(f) f.StartsWith("ReTransmit"))
+                Assert.Contains(saved, Function(text) text.Contains("Retransmitted Successfully"))
+            End Using
+            Assert.Equal("T", OtherMastersTests.Rows("select cclientstatus from tblclmast where cclientcode = 'TR1412'").Rows(0)(0))
+        Finally
+            ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode = 'TR1412'")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Edit Client Code: an active client's code is changed to the new one typed.</summary>
+    <Fact>
+    Public Sub ActiveClientsCodeIsChanged()
+        Dim opened = OtherMastersTests.Opened("mnuEditClCode", "frmEditClientcode")
+        Dim screen = opened.Screen
+        Try
+            OtherMastersTests.Type(screen, "ctxtOldclcode", "EC1413")
+            OtherMastersTests.Type(screen, "ctxtNewclcode", "EC1413N")
+            Dim shown = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdChange").PerformClick())
+            Assert.Contains("Client Code Changed Successfully", shown)
+            Assert.Equal("EC1413N", OtherMastersTests.Rows("select cclientcode from tblclmast where ncommonclientnumber = 1413").Rows(0)(0))
+        Finally
+            ReportsTests.Execute("update tblclmast set cclientcode = 'EC1413' where ncommonclientnumber = 1413")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+End Class
