@@ -24,7 +24,8 @@ ALTER TABLE zensatro.tblcdslcldetails ADD COLUMN IF NOT EXISTS daccountopeningda
 ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS cclientboid varchar(4000),
     ADD COLUMN IF NOT EXISTS daccountopeningdate date;
 CREATE TABLE IF NOT EXISTS zensatro.tblfranking (ncommonclientnumber numeric);
-ALTER TABLE zensatro.tblfranking ADD COLUMN IF NOT EXISTS dreceiveddate date;
+ALTER TABLE zensatro.tblfranking ADD COLUMN IF NOT EXISTS dreceiveddate date, ADD COLUMN IF NOT EXISTS dsenddate date,
+    ADD COLUMN IF NOT EXISTS dagrementdate date, ADD COLUMN IF NOT EXISTS cuser varchar(4000);
 
 -- A client verified through the client master and waiting for transmission (form status V), and one unverified,
 -- modified and verified again (form status U) for retransmission, and an active client whose code is changed.
@@ -73,4 +74,32 @@ BEGIN
   UPDATE zensatro.tblldcldetails SET cowncode = icnewclientcode
   WHERE ncommonclientnumber = incommonclientnumber AND cowncode = icoldclientcode;
   oresult := '99Client Code Changed Successfully';
+END $$;
+
+-- Franking: the screen's file of clients sent (code, name, send date, common number) or received back (code, name,
+-- send date, received date, agreement date, common number), read back from the import folder.
+CREATE PROCEDURE zensatro.sp_cmclientfranking(OUT oresult varchar, icmuact varchar, icuser varchar,
+    icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[]; n integer := 0;
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
+    INSERT INTO zensatro.tblfranking (ncommonclientnumber, dsenddate, cuser)
+    VALUES (btrim(r[4])::numeric, nullif(btrim(r[3]), '')::date, upper(icuser));
+    n := n + 1;
+  END LOOP;
+  oresult := '99' || n || ' Record(s) Sent for Franking';
+END $$;
+CREATE PROCEDURE zensatro.sp_cmreceivefranking(OUT oresult varchar, icmuact varchar, icuser varchar,
+    icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[]; n integer := 0;
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
+    UPDATE zensatro.tblfranking SET dreceiveddate = nullif(btrim(r[4]), '')::date,
+        dagrementdate = nullif(btrim(r[5]), '')::date, cuser = upper(icuser)
+    WHERE ncommonclientnumber = btrim(r[6])::numeric;
+    n := n + 1;
+  END LOOP;
+  oresult := '99' || n || ' Record(s) Received from Franking';
 END $$;

@@ -114,4 +114,27 @@ Public Class TransmitTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>Send for Franking: an active client is given its send date and saved; the file sent is read back into the franking table.</summary>
+    <Fact>
+    Public Sub ActiveClientIsSentForFranking()
+        Dim opened = OtherMastersTests.Opened("mnuSendFranking", "frmClientfranking")
+        Dim screen = opened.Screen
+        Try
+            OtherMastersTests.Click(screen, "Refresh")
+            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientFranking")
+            Dim row = grid.LocateByValue("CCLIENTCODE", "EC1413")
+            Assert.True(row >= 0)
+            grid.SetRowCellValue(row, "DSENDDATE", Today)
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim saved = OtherMastersTests.Click(screen, "Save")
+                Assert.Contains("ClientFranking.csv", ftp.Received)
+                Assert.Contains(saved, Function(text) text.Contains("1 Record(s) Sent for Franking"))
+            End Using
+            Assert.Equal(Today, CDate(OtherMastersTests.Rows("select dsenddate from tblfranking where ncommonclientnumber = 1413").Rows(0)(0)))
+        Finally
+            ReportsTests.Execute("delete from tblfranking where ncommonclientnumber = 1413")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
