@@ -137,4 +137,27 @@ Public Class TransmitTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>Received from Franking: a client sent for franking is given its received and agreement dates and saved; the file sent is read back into its franking row.</summary>
+    <Fact>
+    Public Sub SentClientIsReceivedFromFranking()
+        ReportsTests.Execute("insert into tblfranking (ncommonclientnumber, dsenddate) values (1413, current_date - 3)")
+        Dim opened = OtherMastersTests.Opened("mnuReceiveFranking", "frmClientfranking")
+        Dim screen = opened.Screen
+        Try
+            OtherMastersTests.Click(screen, "Refresh")
+            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientFranking")
+            Dim row = grid.LocateByValue("CCLIENTCODE", "EC1413")
+            Assert.True(row >= 0)
+            grid.SetRowCellValue(row, "DRECEIVEDDATE", Today)
+            grid.SetRowCellValue(row, "DAGREMENTDATE", Today)
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Assert.Contains(OtherMastersTests.Click(screen, "Save"), Function(text) text.Contains("1 Record(s) Received from Franking"))
+            End Using
+            Assert.Equal(Today, CDate(OtherMastersTests.Rows("select dreceiveddate from tblfranking where ncommonclientnumber = 1413").Rows(0)(0)))
+        Finally
+            ReportsTests.Execute("delete from tblfranking where ncommonclientnumber = 1413")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
