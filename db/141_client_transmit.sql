@@ -103,3 +103,38 @@ BEGIN
   END LOOP;
   oresult := '99' || n || ' Record(s) Received from Franking';
 END $$;
+
+-- Re-Initialize Batch: a CDSL client exported in BO upload batch 7 of the company's DP, whose BO id never came back,
+-- and the procedure that takes the batch's clients still without one out of it (batch 0), to be exported again.
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS ncdslbatchno numeric DEFAULT 0,
+    ADD COLUMN IF NOT EXISTS nnsdlbatchno numeric DEFAULT 0, ADD COLUMN IF NOT EXISTS centryfromekyc varchar(1);
+ALTER TABLE zensatro.tblcdslcldetails ADD COLUMN IF NOT EXISTS cinstaflag varchar(1),
+    ADD COLUMN IF NOT EXISTS cdpinternalreferenceno varchar(4000);
+ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS cdpid varchar(10),
+    ADD COLUMN IF NOT EXISTS cdpinternalreferencenono varchar(4000);
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, cformstatus,
+    ncdslbatchno) VALUES (1414, 'RB1414', 'NEHA SAWANT', 2, 'A', 'V', 7);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber) VALUES (1414);
+INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber, cbranchcode, ndpid, cinstaflag, cclientboid,
+    cdpinternalreferenceno) VALUES (1414, 'HO', 12000000, 'N', '                ', 'REF1414');
+
+CREATE PROCEDURE zensatro.sp_initbatch(OUT oresult varchar, iuact varchar, icoption varchar, icdpid varchar,
+    inbatchno numeric, icexportdate varchar, inimportflag numeric, icfilename varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE n integer := 0;
+BEGIN
+  IF icoption = 'CDSL Bo Upload' THEN
+    UPDATE zensatro.tblclmast m SET ncdslbatchno = 0 FROM zensatro.tblcdslcldetails d
+    WHERE d.ncommonclientnumber = m.ncommonclientnumber AND m.ncdslbatchno = inbatchno AND d.ndpid = icdpid::numeric
+      AND ((d.cinstaflag = 'N' AND d.cclientboid = '                ') OR (d.cinstaflag = 'Y' AND d.cclientboid <> '                '));
+  ELSIF icoption = 'NSDL Bo Upload' THEN
+    UPDATE zensatro.tblclmast m SET nnsdlbatchno = 0 FROM zensatro.tblnsdlcldetails d
+    WHERE d.ncommonclientnumber = m.ncommonclientnumber AND m.nnsdlbatchno = inbatchno AND d.cdpid = icdpid
+      AND d.cclientboid = '        ';
+  ELSE
+    oresult := '01' || icoption || ' batches are not re-initialized here';
+    RETURN;
+  END IF;
+  GET DIAGNOSTICS n = ROW_COUNT;
+  oresult := '99' || n || ' Record(s) Re-Initialized Successfully';
+END $$;

@@ -160,4 +160,29 @@ Public Class TransmitTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>Re-Initialize Batch: a CDSL BO upload batch lists its client whose BO id never came back; saved, the client leaves the batch.</summary>
+    <Fact>
+    Public Sub CdslBatchIsReinitialized()
+        Dim opened = OtherMastersTests.Opened("mnuInitBatch", "frmReInitBatch")
+        Dim screen = opened.Screen
+        Dim focus = GetType(Control).GetMethod("OnGotFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Try
+            Member(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "ccboAccountType").Text = "CDSL Bo Upload"
+            Dim dp = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leDPID")
+            focus.Invoke(dp, {EventArgs.Empty})
+            dp.ItemIndex = 0
+            Dim batch = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leBatchNo")
+            focus.Invoke(batch, {EventArgs.Empty})
+            batch.EditValue = 7D
+            OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
+            Assert.True(Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwAvailableForRein").LocateByValue("CCLIENTCODE", "RB1414") >= 0)
+            Dim saved = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+            Assert.Contains(saved, Function(text) text.Contains("1 Record(s) Re-Initialized Successfully"))
+            Assert.Equal(0D, CDec(OtherMastersTests.Rows("select ncdslbatchno from tblclmast where ncommonclientnumber = 1414").Rows(0)(0)))
+        Finally
+            ReportsTests.Execute("update tblclmast set ncdslbatchno = 7 where ncommonclientnumber = 1414")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
