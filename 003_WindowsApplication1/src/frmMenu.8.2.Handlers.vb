@@ -82,14 +82,6 @@ Partial Public Class frmMenu
         mnuInitBatch.Enabled = False
     End Sub
 
-    Private Sub menuclquery_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles menuclquery.ItemClick
-
-        MainformDisplay()
-        frmQueryClient.MdiParent = Me
-        frmQueryClient.Show()
-        menuclquery.Enabled = False
-    End Sub
-
     Private Sub mnuScan_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuScan.ItemClick
         Dim prole As String = "ScanSignature"
         Dim pchoice As String = ""

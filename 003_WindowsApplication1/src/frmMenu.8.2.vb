@@ -307,6 +307,14 @@ Partial Public Class frmMenu
         mnujrgschmmaster.Enabled = False
     End Sub
 
+    Private Sub menuclquery_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles menuclquery.ItemClick
+
+        MainformDisplay()
+        frmQueryClient.MdiParent = Me
+        frmQueryClient.Show()
+        menuclquery.Enabled = False
+    End Sub
+
     Private Sub mnuutireport1_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport1.ItemClick
         Dim frmscommon20 As New frmcomrpt
         frmscommon20.MdiParent = Me

@@ -19,7 +19,7 @@ Partial Public Class frmQueryClient
     Private Sub frmQueryClient_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
             ' The close box is disabled, so cmdExit is the way out and its menu re-enabling runs.
-            gcomFun.LD_DisableCloseButton(Me.Handle)
+            myFunction.LD_DisableCloseButton(Me.Handle)
             Me.leBranch.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
 
             Me.cboStyleFormats.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)

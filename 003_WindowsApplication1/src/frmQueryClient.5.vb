@@ -38,7 +38,7 @@ Partial Public Class frmQueryClient
     Private Sub cmdRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdRefresh.Click
         Try
             ' Refresh reruns the whole load routine rather than rebinding the grids.
-            frmQueryClient_Load()
+            frmQueryClient_Load(Me, EventArgs.Empty)
         Catch ex As Exception
             PublicSub.CatchEx(ex, Me)
         End Try
@@ -281,11 +281,11 @@ Partial Public Class frmQueryClient
             Dim link As BaseExportLink = DirectCast(Me.grVwLDDetails.CreateExportLink(exporter), BaseExportLink)
             ' Groups are exported in their current state rather than all expanded.
             TryCast(link, GridViewExportLink).ExpandAll = False
-            AddHandler link.Progress, AddressOf link_Progress
+            AddHandler link.Progress, AddressOf Grid_CustomExportProgress
             link.ExportTo(True)
 
             exporter.Dispose()
-            RemoveHandler link.Progress, AddressOf link_Progress
+            RemoveHandler link.Progress, AddressOf Grid_CustomExportProgress
             Cursor.Current = currentCursor
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Export, frmMenu.menuclquery)
 

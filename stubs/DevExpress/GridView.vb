@@ -1204,6 +1204,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Function GetGroupRowValue(rowHandle As Integer, column As GridColumn) As Object
             Return GetRowCellValue(rowHandle, column)
         End Function
+
+        ''' <summary>A link that exports the view's shown table through the provider.</summary>
+        Public Function CreateExportLink(provider As Global.DevExpress.XtraExport.IExportProvider) As Global.DevExpress.XtraGrid.Export.BaseExportLink
+            Return New Global.DevExpress.XtraGrid.Export.GridViewExportLink(Me, provider)
+        End Function
     End Class
 
     Public Class CustomFilterDialogEventArgs
@@ -1365,5 +1370,55 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
     Public Class GridViewRects
         Public Property Bounds As Rectangle
         Public Property Rows As Rectangle
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraExport
+    ''' <summary>Where an export link writes: the file it names.</summary>
+    Public Interface IExportProvider
+        Inherits IDisposable
+        ReadOnly Property FileName As String
+    End Interface
+End Namespace
+
+Namespace DevExpress.XtraGrid.Export
+    Public Enum ExportPhase
+        Link
+    End Enum
+
+    Public Class ProgressEventArgs
+        Inherits EventArgs
+        Public Sub New(phase As ExportPhase, position As Integer)
+            Me.Phase = phase : Me.Position = position
+        End Sub
+        Public ReadOnly Property Phase As ExportPhase
+        Public ReadOnly Property Position As Integer
+    End Class
+
+    Public Delegate Sub ProgressEventHandler(sender As Object, e As ProgressEventArgs)
+
+    ''' <summary>Exports a view's shown table (headers and cell texts) to its provider's file, as an Excel sheet.</summary>
+    Public Class BaseExportLink
+        Protected ReadOnly View As Global.DevExpress.XtraGrid.Views.Base.BaseView
+        Protected ReadOnly Provider As Global.DevExpress.XtraExport.IExportProvider
+        Public Event Progress As ProgressEventHandler
+        Public Sub New(view As Global.DevExpress.XtraGrid.Views.Base.BaseView, provider As Global.DevExpress.XtraExport.IExportProvider)
+            Me.View = view : Me.Provider = provider
+        End Sub
+        Public Sub ExportTo(createDocument As Boolean)
+            Dim table = View.GetExportTable()
+            RaiseEvent Progress(Me, New ProgressEventArgs(ExportPhase.Link, 0))
+            table.WriteXls(Provider.FileName)
+            RaiseEvent Progress(Me, New ProgressEventArgs(ExportPhase.Link, 100))
+        End Sub
+    End Class
+
+    Public Class GridViewExportLink
+        Inherits BaseExportLink
+        Public Sub New(view As Global.DevExpress.XtraGrid.Views.Base.BaseView, provider As Global.DevExpress.XtraExport.IExportProvider)
+            MyBase.New(view, provider)
+        End Sub
+        ''' <summary>Group rows: the stand-in's views show none, so all rows are written either way.</summary>
+        Public Property ExpandAll As Boolean = True
     End Class
 End Namespace

@@ -475,5 +475,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim loGridView = TryCast(Me, DevExpress.XtraGrid.Views.Grid.GridView)
             If loGridView IsNot Nothing Then loGridView.BestFitColumns()
         End Sub
+
+        ''' <summary>Takes over another view's layout: a grid view takes a grid view's columns.</summary>
+        Public Sub Assign(source As BaseView, copyEvents As Boolean)
+            Dim loGridView = TryCast(Me, DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim loSource = TryCast(source, DevExpress.XtraGrid.Views.Grid.GridView)
+            If loGridView IsNot Nothing AndAlso loSource IsNot Nothing Then loGridView.Assign(loSource, copyEvents)
+        End Sub
     End Class
 End Namespace

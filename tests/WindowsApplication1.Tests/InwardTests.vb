@@ -1,0 +1,64 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The verify-transmit group's query and tracking screens (group A2-verify-transmit: Client Query, the form trackers
+' and Inward/Outward) as frmMenu opens them after the HO login, against the local database. Needs an X display.
+Public Class InwardTests
+    Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase
+
+    Private Shared Function Member(target As Object, name As String) As Object
+        Dim t = target.GetType()
+        Dim p = t.GetProperty(name, Hidden)
+        If p IsNot Nothing Then Return p.GetValue(target)
+        Return t.GetField(name, Hidden).GetValue(target)
+    End Function
+
+    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            Dim shown = LoginTests.Answering(Sub()
+                                                 ok = login.OnLoginLoad()
+                                                 GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                                                 ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                             End Sub)
+            Assert.True(ok, String.Join(" | ", shown))
+        End Using
+        Dim menu As New WindowsApplication1.frmMenu()
+        LoginTests.Answering(Sub() menu.Show())
+        Return menu
+    End Function
+
+    ''' <summary>Client Query opens from its menu item and lists the firms (MFIRM, db/142) in its firm look-up; its load
+    ''' stops with the program's error before its client list; Print, with no result shown, says so; Exit closes the
+    ''' screen after its question.</summary>
+    <Fact>
+    Public Sub ClientQueryOpensAndClosesFromItsMenuItem()
+        Dim menu = LoggedInMenu()
+        Dim screen As Form = Nothing
+        Try
+            Dim item = CType(Member(menu, "menuclquery"), DevExpress.XtraBars.BarItem)
+            Dim shown = AdminUtilitiesTests.AnsweringYes(Sub()
+                                                             item.PerformClick()
+                                                             Application.DoEvents()
+                                                             screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmQueryClient)().SingleOrDefault()
+                                                         End Sub)
+            Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
+            Assert.False(item.Enabled)
+            ' The load stops where it formats the insurance column estimated_premium, which this grid doesn't have.
+            Assert.Contains(shown, Function(m) m.Contains("Object reference not set") AndAlso m.Contains("frmQueryClient_Load"))
+            Dim firms = CType(CType(Member(screen, "leldfirmname"), DevExpress.XtraEditors.LookUpEdit).Properties.DataSource, DataView)
+            Assert.Equal("CCM SECURITIES LTD", firms(0)("Company_Name"))
+            Dim printed = AdminUtilitiesTests.AnsweringYes(Sub() CType(Member(screen, "cmdPrint"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+            Assert.Equal({"Do not have any data to print!"}, printed)
+            Dim closed = AdminUtilitiesTests.AnsweringYes(Sub() CType(Member(screen, "cmdExit"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+            Assert.Equal({"Are you sure you want to Close this Form."}, closed)
+            Assert.True(screen.IsDisposed)
+        Finally
+            LoginTests.Answering(Sub()
+                                     If screen IsNot Nothing AndAlso Not screen.IsDisposed Then screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
+End Class
