@@ -26,6 +26,7 @@ Partial Public Class frmFormTrackerDispatched
     Dim repotxtremark As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
     Dim repodateedit As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
     Private mnrecpos As Int16 = 0
+    Public ltmstring As String = ""
 
     Public Sub New()
 

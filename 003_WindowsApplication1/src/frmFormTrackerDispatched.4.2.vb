@@ -4,7 +4,6 @@ Imports DevExpress.XtraBars
 Imports DevExpress.XtraEditors
 Imports WindowsApplication1.generalmodule
 Imports System.IO
-Imports System.IO.File
 Imports System.Text
 Imports WindowsApplication1.ModuleGVars
 

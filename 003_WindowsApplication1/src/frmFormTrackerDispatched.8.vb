@@ -45,14 +45,14 @@ Partial Public Class frmFormTrackerDispatched
     ''' notifies nobody on its own; a handler runs only when this class calls RaiseEvent for that
     ''' event.
     ''' </summary>
-    Public Event frmAdd As frmAddEventHandler
-    Public Event frmEdit As frmEditEventHandler
-    Public Event frmDelete As frmDeleteEventHandler
-    Public Event frmRefresh As frmRefreshEventHandler
-    Public Event frmSave As frmSaveEventHandler
-    Public Event frmBrowse As frmBrowseEventHandler
-    Public Event frmPrint As frmPrintEventHandler
-    Public Event frmExcel As frmExcelEventHandler
-    Public Event frmExit As frmExitEventHandler
+    Private Event frmAdd As frmAddEventHandler
+    Private Event frmEdit As frmEditEventHandler
+    Private Event frmDelete As frmDeleteEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
+    Private Event frmSave As frmSaveEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
+    Private Event frmPrint As frmPrintEventHandler
+    Private Event frmExcel As frmExcelEventHandler
+    Private Event frmExit As frmExitEventHandler
 
 End Class

@@ -27,14 +27,6 @@ Partial Public Class frmMenu
         mnuEditClCode.Enabled = False
     End Sub
 
-    Private Sub mnuFormtrackerfordispatch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerfordispatch.ItemClick
-
-        MainformDisplay()
-        frmFormTrackerDispatched.MdiParent = Me
-        frmFormTrackerDispatched.Show()
-        mnuFormtrackerfordispatch.Enabled = False
-    End Sub
-
     Private Sub mnuFormtrackerforreceipt_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerforreceipt.ItemClick
 
         MainformDisplay()

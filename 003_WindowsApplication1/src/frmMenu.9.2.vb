@@ -258,6 +258,14 @@ Partial Public Class frmMenu
         mnuErrorLog.Enabled = False
     End Sub
 
+    Private Sub mnuFormtrackerfordispatch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerfordispatch.ItemClick
+
+        MainformDisplay()
+        frmFormTrackerDispatched.MdiParent = Me
+        frmFormTrackerDispatched.Show()
+        mnuFormtrackerfordispatch.Enabled = False
+    End Sub
+
     Private Sub mnuCouriermast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCouriermast.ItemClick
 
         MainformDisplay()

@@ -61,4 +61,60 @@ Public Class InwardTests
                                  End Sub)
         End Try
     End Sub
+
+    Private Shared Sub Toolbar(screen As Form, name As String)
+        Dim manager = CType(Member(screen, "brmainmenu"), DevExpress.XtraBars.BarManager)
+        manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
+    End Sub
+
+    Private Shared Sub Invoke(screen As Form, method As String, ParamArray args As Object())
+        screen.GetType().GetMethod(method, Hidden).Invoke(screen, args)
+    End Sub
+
+    ''' <summary>Form Tracker for H.O. Dispatched opens from its menu item; Add numbers a new transaction, the branch
+    ''' (CDSLHO, db/119) and the courier (db/142) are entered, Refresh lists the branch's active clients, the two ticked
+    ''' ones are accepted, and Save sends the screen's file by FTP and keeps both forms (PK_INOUTDOCS); the transaction
+    ''' is then listed with its courier and two documents.</summary>
+    <Fact>
+    Public Sub FormTrackerDispatchedSavesAndReadsBackAnEntry()
+        Dim menu = LoggedInMenu()
+        ReportsTests.Execute("DELETE FROM zensatro.tblinoutdocs")
+        Dim screen As Form = Nothing
+        Try
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim item = CType(Member(menu, "mnuFormtrackerfordispatch"), DevExpress.XtraBars.BarItem)
+                Dim shown = LoginTests.Answering(Sub()
+                                                     item.PerformClick()
+                                                     Application.DoEvents()
+                                                     screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmFormTrackerDispatched)().SingleOrDefault()
+                                                 End Sub)
+                Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
+                Assert.False(item.Enabled)
+                Dim saved = AdminUtilitiesTests.AnsweringYes(
+                    Sub()
+                        Toolbar(screen, "Add")
+                        CType(Member(screen, "ctxtBranch"), Control).Text = "CDSLHO"
+                        Invoke(screen, "validateBranch")
+                        CType(Member(screen, "lecourieredit"), DevExpress.XtraEditors.LookUpEdit).ItemIndex = 0
+                        Invoke(screen, "lecourieredit_Validating", screen, New System.ComponentModel.CancelEventArgs())
+                        CType(Member(screen, "cmdrefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                        Dim clients = CType(Member(screen, "grvwcourierDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
+                        For i = 0 To clients.RowCount - 1
+                            clients.SetRowCellValue(i, "Add", 1)
+                        Next
+                        CType(Member(screen, "cmdAccept"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                        Toolbar(screen, "Save")
+                    End Sub)
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, saved)
+                Dim kept = CType(Member(screen, "grvwcourierDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Assert.Equal("CITY COURIER", kept.GetRowCellValue(0, "Courier").ToString())
+                Assert.Equal("2", kept.GetRowCellValue(0, "Qty").ToString())
+            End Using
+        Finally
+            LoginTests.Answering(Sub()
+                                     If screen IsNot Nothing AndAlso Not screen.IsDisposed Then screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
 End Class
