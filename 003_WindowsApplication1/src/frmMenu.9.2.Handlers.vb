@@ -12,14 +12,6 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuFormtrackerfordispatch_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerfordispatch.ItemClick
-
-        MainformDisplay()
-        frmFormTrackerDispatched.MdiParent = Me
-        frmFormTrackerDispatched.Show()
-        mnuFormtrackerfordispatch.Enabled = False
-    End Sub
-
     Private Sub mnuFormtrackerforreceipt_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerforreceipt.ItemClick
 
         MainformDisplay()
