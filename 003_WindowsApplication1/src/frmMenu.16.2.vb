@@ -34,6 +34,30 @@ Partial Public Class frmMenu
         mnuBillCategoryMaster.Enabled = False
     End Sub
 
+    Private Sub mnuScanImportSign_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuScanImportSign.ItemClick
+        Dim lcMenuName As String = "ScanSignature"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then Exit Sub
+        ' The form opens only when checkconnection returns "Y". Under Option Compare Text, "y"
+        ' also matches. Any other reply returns silently, and this item is never disabled.
+        lcCheckConnect = checkconnection()
+        If lcCheckConnect = "Y" Then
+            frmscansignatureNew.MdiParent = Me
+            frmscansignatureNew.Show()
+        End If
+    End Sub
+
+    Private Sub mnuModifyUploadDocuments_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuModifyUploadDocuments.ItemClick
+        ' This item sets the "Modification Document" option and its own caption on the same shared
+        ' upload form instance.
+        frmUploadDocuments.MdiParent = Me
+        frmUploadDocuments.pcImpexpOption = "Modification Document"
+        frmUploadDocuments.Text = "Modify Upload & View Documents"
+        frmUploadDocuments.Show()
+        mnuUploadDocuments.Enabled = False
+    End Sub
+
     Private Sub mnuISICmaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuISICmaster.ItemClick
         ' Enabled is set to True here, so the item stays clickable and later clicks show the same
         ' default instance again.
@@ -204,6 +228,16 @@ Partial Public Class frmMenu
         frmBulkSubBrokerage.MdiParent = Me
         frmBulkSubBrokerage.Show()
         mnuSubBrokVariation.Enabled = False
+    End Sub
+
+    Private Sub mnuUploadDocuments_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUploadDocuments.ItemClick
+        ' frmUploadDocuments is shared with the modification-document item. The option and the
+        ' caption are both reassigned on every launch, so the title matches the item used last.
+        frmUploadDocuments.MdiParent = Me
+        frmUploadDocuments.pcImpexpOption = "Account Opening Document"
+        frmUploadDocuments.Text = "Upload & View Documents"
+        frmUploadDocuments.Show()
+        mnuUploadDocuments.Enabled = False
     End Sub
 
     Private Sub mnudpmodification_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudpmodification.ItemClick

@@ -90,30 +90,6 @@ Partial Public Class frmMenu
         menuclquery.Enabled = False
     End Sub
 
-    Private Sub mnuScan_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuScan.ItemClick
-        Dim prole As String = "ScanSignature"
-        Dim pchoice As String = ""
-        If Checkrole(prole, pchoice) = False Then Exit Sub
-
-        lcCheckConnect = checkconnection()
-        If lcCheckConnect = "Y" Then
-            frmScanSignature.MdiParent = Me
-            frmScanSignature.Show()
-        End If
-    End Sub
-
-    Private Sub mnuScandoc_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuScandoc.ItemClick
-        Dim prole As String = "ScanDocument"
-        Dim pchoice As String = ""
-        If Checkrole(prole, pchoice) = False Then Exit Sub
-
-        lcCheckConnect = checkconnection()
-        If lcCheckConnect = "Y" Then
-            frmScanDocument.MdiParent = Me
-            frmScanDocument.Show()
-        End If
-    End Sub
-
     Private Sub mnuReceiveFranking_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuReceiveFranking.ItemClick
         Dim prole As String = "ReceiveFranking"
         Dim pchoice As String = ""

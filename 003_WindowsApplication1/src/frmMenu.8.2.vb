@@ -314,6 +314,30 @@ Partial Public Class frmMenu
         frmscommon20.Show()
     End Sub
 
+    Private Sub mnuScan_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuScan.ItemClick
+        Dim prole As String = "ScanSignature"
+        Dim pchoice As String = ""
+        If Checkrole(prole, pchoice) = False Then Exit Sub
+
+        lcCheckConnect = checkconnection()
+        If lcCheckConnect = "Y" Then
+            frmScanSignature.MdiParent = Me
+            frmScanSignature.Show()
+        End If
+    End Sub
+
+    Private Sub mnuScandoc_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuScandoc.ItemClick
+        Dim prole As String = "ScanDocument"
+        Dim pchoice As String = ""
+        If Checkrole(prole, pchoice) = False Then Exit Sub
+
+        lcCheckConnect = checkconnection()
+        If lcCheckConnect = "Y" Then
+            frmScanDocument.MdiParent = Me
+            frmScanDocument.Show()
+        End If
+    End Sub
+
     Private Sub mnuutireport2_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuutireport2.ItemClick
         Dim frmscommon20 As New frmcomrpt
         frmscommon20.MdiParent = Me

@@ -552,4 +552,47 @@ Catch ex As Exception
 CatchOperations(ex, Me)
 End Try
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents grpclsign As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ImgCl As AxImgeditLibCtl.AxImgEdit
+    Friend WithEvents grConClient As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grViewClient As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grConNSDlAuthSign As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grViewNSDlAuthSign As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnResetScanner As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnSelectScanner As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnScanSignature As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repCheckSelection As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents GridColumn12 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn13 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ImageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents StyleController1 As DevExpress.XtraEditors.StyleController
+    Friend WithEvents pnlscanoptions As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblscanoptions As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents AxImgMain As AxImgeditLibCtl.AxImgEdit
+    Friend WithEvents leActype As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblactype As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GridColumn14 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents rdgrptypeofrecord As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn15 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn16 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkScanAuth As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RepositoryItemComboBox1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents GridColumn17 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkScan As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents AxImgScan As AxScanLibCtl.AxImgScan
 End Class

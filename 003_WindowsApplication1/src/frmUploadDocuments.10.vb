@@ -39,6 +39,8 @@ Partial Public Class frmUploadDocuments
 #Region "Variable Declaration"
     Private IsExiting As Boolean
     Private mbattach As Boolean
+    Public gcDocFileName As String = ""
+    Public mbpicedited As Boolean = False
 
 
 #End Region

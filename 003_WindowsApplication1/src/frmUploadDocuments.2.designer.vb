@@ -711,4 +711,53 @@ Partial Class frmUploadDocuments
 
     End Sub
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents grpUpload As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ctxtClientName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtClientCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents grpView As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents pcDocument As DevExpress.XtraEditors.PopupContainerEdit
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grConClientList As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwClientList As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CCLIENTCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CCLIENTNAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CDOCDESC As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents PDOC As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents CFILENAME As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepDocument As DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit
+    Friend WithEvents btnLoadDoc As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents leDocId As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents leActype As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents COWNCODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents DMODIFYDATE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkCKYCDocument As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents NCOMMONCLIENTNUMBER As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NDOCUMENTID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PnlHolder As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cboHolderNo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents NHOLDER As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents cmdImageEdit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkEkycDoc As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblPoaPanNumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lePoaPanNumber As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents CPANNUMBER As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents pnlModifyFilter As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ctxtTranNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ddptodt As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents ddpfromdt As DevExpress.XtraEditors.DateEdit
 End Class

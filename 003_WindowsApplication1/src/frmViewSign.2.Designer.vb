@@ -133,4 +133,12 @@ Partial Class frmViewSign
 
     End Sub
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnmin As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnmax As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents AxImgEdit1 As AxImgeditLibCtl.AxImgEdit
+    Friend WithEvents ImageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents btnrotateright As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnrotateleft As DevExpress.XtraEditors.SimpleButton
 End Class

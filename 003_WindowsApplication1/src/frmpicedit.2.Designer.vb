@@ -159,4 +159,16 @@ Partial Class frmpicedit
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents txtWidth As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtHight As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnApply As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblSize As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents BtnReset As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl1 As Global.DevExpress.XtraEditors.PanelControl
+    Friend WithEvents picEdit As Global.DevExpress.XtraEditors.PictureEdit
 End Class

@@ -415,6 +415,14 @@ Namespace DevExpress.XtraPrinting
         Public ReadOnly Property PrintingSystem As PrintingSystem
         Public Property Component As Object
     End Class
+
+    ''' <summary>The options of a text export: the separator between values.</summary>
+    Public Class TextExportOptions
+        Public Sub New(separator As String)
+            Me.Separator = separator
+        End Sub
+        Public Property Separator As String
+    End Class
 End Namespace
 
 Namespace DevExpress.XtraPrintingLinks
