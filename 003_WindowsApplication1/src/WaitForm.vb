@@ -93,4 +93,9 @@ Public Class WaitForm
             Instance(pOwner) = value
         End Set
     End Property
+
+    ''' <summary>The upload screen's form: Instance.SetCaption(text) changes the window's text.</summary>
+    Public Sub SetCaption(ByVal pCaption As String)
+        Caption = pCaption
+    End Sub
 End Class
