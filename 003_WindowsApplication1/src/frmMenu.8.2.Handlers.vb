@@ -9,30 +9,6 @@ Imports System.Data.SqlClient
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuScan_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuScan.ItemClick
-        Dim prole As String = "ScanSignature"
-        Dim pchoice As String = ""
-        If Checkrole(prole, pchoice) = False Then Exit Sub
-
-        lcCheckConnect = checkconnection()
-        If lcCheckConnect = "Y" Then
-            frmScanSignature.MdiParent = Me
-            frmScanSignature.Show()
-        End If
-    End Sub
-
-    Private Sub mnuScandoc_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuScandoc.ItemClick
-        Dim prole As String = "ScanDocument"
-        Dim pchoice As String = ""
-        If Checkrole(prole, pchoice) = False Then Exit Sub
-
-        lcCheckConnect = checkconnection()
-        If lcCheckConnect = "Y" Then
-            frmScanDocument.MdiParent = Me
-            frmScanDocument.Show()
-        End If
-    End Sub
-
     Private Sub mnuEvlaliaWelcome_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEvlaliaWelcome.ItemClick
         ' All four letter entries share the default frmComRptLet instance and set its pnMenuIndex,
         ' so they are disabled together. Otherwise another entry could change the index of the
