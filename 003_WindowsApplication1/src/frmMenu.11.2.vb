@@ -537,4 +537,42 @@ Partial Public Class frmMenu
             mnulduccregistration.Enabled = False
         End If
     End Sub
+
+    Private Sub mnuIMPKRA_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuIMPKRA.ItemClick
+        Dim lcmenuname As String = "ImportKraResponce"
+        Dim lcformName As String = ""
+        Dim lcview As Boolean
+
+        lcview = CheckRole(lcmenuname, lcformName)
+        If lcview = False Then
+            Exit Sub
+        Else
+            Call MainformDisplay()
+            frmImpData.MdiParent = Me
+            ' frmImpData is one default instance shared by several import menus. pcImpexpOption
+            ' must be set before each Show to choose which import it runs.
+            frmImpData.pcImpexpOption = "KRA Response"
+            frmImpData.Show()
+            mnuBank.Enabled = False
+        End If
+
+
+    End Sub
+
+    Private Sub mnuImpdpb9_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpdpb9.ItemClick
+        Dim lcmenuname As String = "Importcdsldpb9"
+        Dim lcformName As String = "BO Details DPS9"
+        Dim lcview As Boolean
+
+        lcview = CheckRole(lcmenuname, lcformName)
+        If lcview = False Then
+            Exit Sub
+        Else
+            Call MainformDisplay()
+            frmImpData.MdiParent = Me
+            frmImpData.pcImpexpOption = "BO Details DPS9"
+            frmImpData.Show()
+            mnuImpdpb9.Enabled = False
+        End If
+    End Sub
 End Class

@@ -13,33 +13,11 @@ Imports CCMDPBase
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuCDSLImpPin_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLImpPin.ItemClick
-        MainformDisplay()
-        frmImpData.MdiParent = Me
-        ' The CDSL PIN import and the LD closure import both use the default instance of
-        ' frmImpData. pcImpexpOption is the only thing that tells them apart. It is passed as
-        ' literal text, so changing either string changes what reaches the form.
-        frmImpData.pcImpexpOption = "CDSL PIN Master (CD12)"
-        frmImpData.Show()
-        mnuCDSLImpPin.Enabled = False
-
-    End Sub
-
     Private Sub mnuKRADetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuKRADetails.ItemClick
         MainformDisplay()
         FrmKRADetails.MdiParent = Me
         FrmKRADetails.Show()
         mnuKRADetails.Enabled = False
-    End Sub
-
-    Private Sub mnuImpLDclosure_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpLDclosure.ItemClick
-        MainformDisplay()
-        frmImpData.MdiParent = Me
-        ' This is the same frmImpData instance as the CDSL PIN import. Clicking this item while
-        ' that screen is open replaces its option.
-        frmImpData.pcImpexpOption = "LD Closure Date"
-        frmImpData.Show()
-        mnuImpLDclosure.Enabled = False
     End Sub
 
     Private Sub mnuaccloseletter_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuaccloseletter.ItemClick

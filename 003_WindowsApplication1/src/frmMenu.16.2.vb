@@ -224,4 +224,112 @@ Partial Public Class frmMenu
         mnuPCRGroupMaster.Enabled = False
     End Sub
 
+
+    Private Sub mnuBulkTerminalUp_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBulkTerminalUp.ItemClick
+        Dim lcMenuName As String = "BULKTERMINALUP"
+        Dim lcSpecname As String = ""
+
+        ' A failed role check returns before anything is shown, so the menu item stays enabled for
+        ' another try.
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        ' frmImpData is the single default instance, reused by several import items. Only the
+        ' pcImpexpOption text differs between them, and it is assigned before Show.
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Bulk Terminal Code Import"
+        frmImpData.Show()
+        ' Only this item is disabled. Other items that open frmImpData remain clickable and write
+        ' pcImpexpOption on the same instance.
+        mnuBulkTerminalUp.Enabled = False
+    End Sub
+
+    Private Sub mnuDPS9ClientImport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDPS9ClientImport.ItemClick
+        Dim lcMenuName As String = "Importcdsldpb9"
+        Dim lcSpecname As String = "DPS9 Client Import"
+
+        ' Here lcSpecname is non-empty and is passed to Checkrole together with the menu name.
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "DPS9 Client Import"
+        frmImpData.Show()
+        mnuDPS9ClientImport.Enabled = False
+    End Sub
+
+    Private Sub mnuimpcdslcd11_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimpcdslcd11.ItemClick
+        Dim lcMenuName As String = "IMPCDSLCD11"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "CDSL CM Details (CD 11)"
+        frmImpData.Show()
+        mnuimpcdslcd11.Enabled = False
+    End Sub
+
+    Private Sub mnuNSDLClientImport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLClientImport.ItemClick
+        Dim lcMenuName As String = "IMPNSDLCLIENT"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "NSDL Client Import"
+        frmImpData.Show()
+        mnuNSDLClientImport.Enabled = False
+    End Sub
+
+    Private Sub mnuFatcaPoaGurImport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFatcaPoaGurImport.ItemClick
+        Dim lcMenuName As String = "ImportFatcaPoaGurdian"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Import Fatca Poa Guardian"
+        frmImpData.Show()
+        mnuFatcaPoaGurImport.Enabled = False
+    End Sub
+
+    Private Sub mnubulkuserdefinedimport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnubulkuserdefinedimport.ItemClick
+        Dim lcMenuName As String = "IMPUSERREMARK"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Bulk Userdefined Data"
+        frmImpData.Show()
+        mnubulkuserdefinedimport.Enabled = False
+    End Sub
+
+    Private Sub mnuimputi90fieldsdata_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimputi90fieldsdata.ItemClick
+        ' This item and the next two open frmImpData without a role check, unlike the other import
+        ' items in this form.
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Import 90 fields"
+        frmImpData.Show()
+        mnuimputi90fieldsdata.Enabled = False
+    End Sub
+
+    Private Sub mnuimputiAUMFile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimputiAUMFile.ItemClick
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Import DP AUM File"
+        frmImpData.Show()
+        mnuimputiAUMFile.Enabled = False
+    End Sub
+
+    Private Sub mnuimputicdddata_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimputicdddata.ItemClick
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Import CDD Details"
+        frmImpData.Show()
+        mnuimputicdddata.Enabled = False
+    End Sub
 End Class

@@ -158,4 +158,61 @@ Partial Public Class frmMenu
         frmclmastinst.Show()
         mnuinstclmastnew.Enabled = False
     End Sub
+
+    Private Sub mnuKRAstatusUpdate_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuKRAstatusUpdate.ItemClick
+        Const cModule As String = "KRAstatusUpdate"
+        Const cModule1 As String = ""
+        If Checkrole(cModule, cModule1) = False Then Exit Sub
+        ' frmImpData is one window object shared by the KRA status, UCC mismatch, NSDL corporate
+        ' signatory, NACH and PAN reconciliation imports. pcImpexpOption is what tells them apart.
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "KRA Status Update"
+        frmImpData.Show()
+        ' Only this command's item is disabled. Another import command can still target the same
+        ' frmImpData while it is open.
+        mnuKRAstatusUpdate.Enabled = False
+    End Sub
+
+    Private Sub mnuUCCmismatch_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuUCCmismatch.ItemClick
+        Const cModule As String = "UCCmismatchdet"
+        Const cModule1 As String = ""
+        If Checkrole(cModule, cModule1) = False Then Exit Sub
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "UCC Mismatch Details"
+        frmImpData.Show()
+        mnuUCCmismatch.Enabled = False
+    End Sub
+
+    Private Sub mnuimpNSDLCorporateSign_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuimpNSDLCorporateSign.ItemClick
+        Const cModule As String = "IMPNSDLCORPOSIGN"
+        Const cModule1 As String = ""
+        If Checkrole(cModule, cModule1) = False Then Exit Sub
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "NSDL Corporate Signatory Import"
+        frmImpData.Show()
+        mnuimpNSDLCorporateSign.Enabled = False
+    End Sub
+
+    Private Sub mnuNachImp_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuNachImp.ItemClick
+        ' There is no role check for the NACH import; anyone who can reach the menu opens it.
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "NACH IMPORT"
+        frmImpData.Show()
+        mnuNachImp.Enabled = False
+    End Sub
+
+    Private Sub mnuPANReconimport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuPANReconimport.ItemClick
+
+        Const cModule As String = "PANRECONCILIATION"
+        Const cModule1 As String = ""
+        ' If the role check fails, the handler returns before frmImpData is given its option or
+        ' shown.
+        If Checkrole(cModule, cModule1) = False Then Exit Sub
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "PAN Reconciliation Import"
+        frmImpData.Show()
+        ' This disables mnuPANReconciliation, a separate item from mnuPANReconimport, the one
+        ' whose click runs this handler.
+        mnuPANReconciliation.Enabled = False
+    End Sub
 End Class

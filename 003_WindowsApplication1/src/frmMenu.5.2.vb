@@ -513,4 +513,23 @@ Partial Public Class frmMenu
         Me.mnuCDSLBranch.Enabled = False
     End Sub
 
+
+    Private Sub mnuBank_ItemClick(ByVal sender As System.Object,
+                                  ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBank.ItemClick
+        ''rights
+        Dim lcMenuName As String = "Importmicrdetails"
+        Dim lcMenuCaption As String = "MICR-BankDetails"
+        ' Checkrole is keyed by both the menu name and the caption. When it refuses, nothing is
+        ' shown and no item is disabled.
+        If Not Checkrole(lcMenuName, lcMenuCaption) Then ' gdvrights is false so exit the function
+            Exit Sub
+        End If
+        ''rights
+        MainformDisplay()
+        frmImpData.MdiParent = Me
+        'Bug-3114
+        frmImpData.pcImpexpOption = "MICR-BankDetails(UTI)"
+        frmImpData.Show()
+        Me.mnuBank.Enabled = False
+    End Sub
 End Class

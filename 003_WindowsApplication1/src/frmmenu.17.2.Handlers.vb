@@ -60,23 +60,6 @@ Partial Public Class frmMenu
         mnuAccountMerging.Enabled = False
     End Sub
 
-    Private Sub mnuimpInstaBOID_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimpInstaBOID.ItemClick
-        Dim pnAction As String = "IMPINSTABOID"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        ' Several import items share this one default instance of frmImpData and differ only in
-        ' the option string. Only the clicked item is disabled, so the other import items stay
-        ' clickable. Clicking one assigns its own option to the same instance.
-        frmImpData.MdiParent = Me
-        ' The option is assigned after MdiParent and before Show, so it is already set when the
-        ' form first appears.
-        frmImpData.pcImpexpOption = "Import Insta BO ID"
-        frmImpData.Show()
-        mnuimpInstaBOID.Enabled = False
-    End Sub
-
     Private Sub mnuBeneficiaryIDMapping_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBeneficiaryIDMapping.ItemClick
         Dim pnAction As String = "BENEIDMAPEDIT"
         Dim pnReason As String = ""
@@ -86,20 +69,6 @@ Partial Public Class frmMenu
         FrmbeneficiaryIDmapping.MdiParent = Me
         FrmbeneficiaryIDmapping.Show()
         mnuBeneficiaryIDMapping.Enabled = False
-    End Sub
-
-    Private Sub mnucvlkradetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucvlkradetails.ItemClick
-        Dim pnAction As String = "ImpCVLKRADetEdit"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        ' Same shared import form as above, with a different option string.
-        frmImpData.MdiParent = Me
-        frmImpData.pcImpexpOption = "Import CVL KRA Details"
-        frmImpData.Show()
-        mnucvlkradetails.Enabled = False
     End Sub
 
     Private Sub mnuJVfileExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJVfileExport.ItemClick
@@ -112,20 +81,6 @@ Partial Public Class frmMenu
         frmJVFileExport.MdiParent = Me
         frmJVFileExport.Show()
         mnuJVfileExport.Enabled = False
-    End Sub
-
-    Private Sub mnuImportBulkUID_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImportBulkUID.ItemClick
-        Dim pnAction As String = "ImpBulkUIDDetails"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        ' Same shared import form, bulk UID variant.
-        frmImpData.MdiParent = Me
-        frmImpData.pcImpexpOption = "Import Bulk UID Details"
-        frmImpData.Show()
-        mnuImportBulkUID.Enabled = False
     End Sub
 
     Private Sub mnuNSDLPOAmod_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
@@ -158,45 +113,6 @@ Partial Public Class frmMenu
         frmexpdata.pcImpExpOption = "UTI Aadhar Details"
         frmexpdata.Show()
         mnuUTIExportUIDDetails.Enabled = False
-    End Sub
-
-    Private Sub mnuImpUTIuidFile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpUTIuidFile.ItemClick
-        Dim pnAction As String = "IMPUTIUIDFILE"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        frmImpData.MdiParent = Me
-        frmImpData.pcImpexpOption = "Import UTI Aadhar File"
-        frmImpData.Show()
-        mnuImpUTIuidFile.Enabled = False
-    End Sub
-
-    Private Sub mnuPANReconciliation_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPANReconciliation.ItemClick
-        Dim pnAction As String = "PANRECONCILIATION"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        frmImpData.MdiParent = Me
-        frmImpData.pcImpexpOption = "PAN Reconciliation Import"
-        frmImpData.Show()
-        mnuPANReconciliation.Enabled = False
-    End Sub
-
-    Private Sub mnuImpUTIBulkDematPOA_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpUTIBulkDematPOA.ItemClick
-        Dim pnAction As String = "IMPBULKDEMATPOA"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        frmImpData.MdiParent = Me
-        frmImpData.pcImpexpOption = "Bulk Demat POA Import"
-        frmImpData.Show()
-        mnuImpUTIBulkDematPOA.Enabled = False
     End Sub
 
     Private Sub mnuUTIcdslmodification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTIcdslmodification.ItemClick
@@ -234,30 +150,6 @@ Partial Public Class frmMenu
         frmexpdata.pcImpExpOption = "NACH Export Details"
         frmexpdata.Show()
         mnuNACHExportDetails.Enabled = False
-    End Sub
-
-    Private Sub mnuImpNACHResponse_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpNACHResponse.ItemClick
-        Dim pnAction As String = "IMPNACHRESPONSE"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        frmImpData.MdiParent = Me
-        frmImpData.pcImpexpOption = "NACH Import Response"
-        frmImpData.Show()
-        mnuImpNACHResponse.Enabled = False
-    End Sub
-
-    Private Sub mnuDPSchemeDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDPSchemeDetails.ItemClick
-        Dim pnAction As String = "IMPDPSCHEMEDET"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        frmImpData.MdiParent = Me
-        frmImpData.pcImpexpOption = "Import DP Scheme Details"
-        frmImpData.Show()
-        mnuDPSchemeDetails.Enabled = False
     End Sub
 
     Private Sub mnuStockModifyLetter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuStockModifyLetter.ItemClick
@@ -339,19 +231,6 @@ Partial Public Class frmMenu
         mnuSIPclient.Enabled = False
     End Sub
 
-    Private Sub mnuImpStampDutyDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpStampDutyDetails.ItemClick
-        Dim pnAction As String = "IMPSTAMPDUTY"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        frmImpData.MdiParent = Me
-        frmImpData.pcImpexpOption = "Stamp Duty Details Import"
-        frmImpData.Show()
-        mnuImpStampDutyDetails.Enabled = False
-    End Sub
-
     Private Sub mnuSSLClientDetailsExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSSLClientDetailsExport.ItemClick
         Dim pnAction As String = "SSLCLIENTEXPORT"
         Dim pnReason As String = ""
@@ -363,19 +242,6 @@ Partial Public Class frmMenu
         frmexpdata.pcImpExpOption = "SSL Client Details Export"
         frmexpdata.Show()
         mnuSSLClientDetailsExport.Enabled = False
-    End Sub
-
-    Private Sub mnuImpUTIRelIDBankFile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpUTIRelIDBankFile.ItemClick
-        Dim pnAction As String = "IMPRELBANKFILE"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        frmImpData.MdiParent = Me
-        frmImpData.pcImpexpOption = "Import REL ID/Bank Status File"
-        frmImpData.Show()
-        mnuImpUTIRelIDBankFile.Enabled = False
     End Sub
 
 End Class

@@ -172,4 +172,138 @@ Partial Public Class frmMenu
         frmNomineeDetails.Show()
         mnuNomineeDetails.Enabled = False
     End Sub
+
+    Private Sub mnuimpInstaBOID_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimpInstaBOID.ItemClick
+        Dim pnAction As String = "IMPINSTABOID"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+        ' Several import items share this one default instance of frmImpData and differ only in
+        ' the option string. Only the clicked item is disabled, so the other import items stay
+        ' clickable. Clicking one assigns its own option to the same instance.
+        frmImpData.MdiParent = Me
+        ' The option is assigned after MdiParent and before Show, so it is already set when the
+        ' form first appears.
+        frmImpData.pcImpexpOption = "Import Insta BO ID"
+        frmImpData.Show()
+        mnuimpInstaBOID.Enabled = False
+    End Sub
+
+    Private Sub mnucvlkradetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucvlkradetails.ItemClick
+        Dim pnAction As String = "ImpCVLKRADetEdit"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+
+        ' Same shared import form as above, with a different option string.
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Import CVL KRA Details"
+        frmImpData.Show()
+        mnucvlkradetails.Enabled = False
+    End Sub
+
+    Private Sub mnuImportBulkUID_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImportBulkUID.ItemClick
+        Dim pnAction As String = "ImpBulkUIDDetails"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+
+        ' Same shared import form, bulk UID variant.
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Import Bulk UID Details"
+        frmImpData.Show()
+        mnuImportBulkUID.Enabled = False
+    End Sub
+
+    Private Sub mnuImpUTIuidFile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpUTIuidFile.ItemClick
+        Dim pnAction As String = "IMPUTIUIDFILE"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Import UTI Aadhar File"
+        frmImpData.Show()
+        mnuImpUTIuidFile.Enabled = False
+    End Sub
+
+    Private Sub mnuPANReconciliation_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPANReconciliation.ItemClick
+        Dim pnAction As String = "PANRECONCILIATION"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "PAN Reconciliation Import"
+        frmImpData.Show()
+        mnuPANReconciliation.Enabled = False
+    End Sub
+
+    Private Sub mnuImpUTIBulkDematPOA_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpUTIBulkDematPOA.ItemClick
+        Dim pnAction As String = "IMPBULKDEMATPOA"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Bulk Demat POA Import"
+        frmImpData.Show()
+        mnuImpUTIBulkDematPOA.Enabled = False
+    End Sub
+
+    Private Sub mnuImpNACHResponse_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpNACHResponse.ItemClick
+        Dim pnAction As String = "IMPNACHRESPONSE"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "NACH Import Response"
+        frmImpData.Show()
+        mnuImpNACHResponse.Enabled = False
+    End Sub
+
+    Private Sub mnuDPSchemeDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDPSchemeDetails.ItemClick
+        Dim pnAction As String = "IMPDPSCHEMEDET"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Import DP Scheme Details"
+        frmImpData.Show()
+        mnuDPSchemeDetails.Enabled = False
+    End Sub
+
+    Private Sub mnuImpStampDutyDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpStampDutyDetails.ItemClick
+        Dim pnAction As String = "IMPSTAMPDUTY"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Stamp Duty Details Import"
+        frmImpData.Show()
+        mnuImpStampDutyDetails.Enabled = False
+    End Sub
+
+    Private Sub mnuImpUTIRelIDBankFile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpUTIRelIDBankFile.ItemClick
+        Dim pnAction As String = "IMPRELBANKFILE"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+
+        frmImpData.MdiParent = Me
+        frmImpData.pcImpexpOption = "Import REL ID/Bank Status File"
+        frmImpData.Show()
+        mnuImpUTIRelIDBankFile.Enabled = False
+    End Sub
 End Class
