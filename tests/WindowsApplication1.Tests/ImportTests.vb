@@ -1,3 +1,4 @@
+Imports System.Windows.Forms
 Imports Xunit
 
 ' The import screen frmImpData as frmMenu's import items open it for the seeded user after the HO login (group
@@ -55,6 +56,8 @@ Public Class ImportTests
         Dim screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmImpData)().Single(Function(f) Not f.IsDisposed)
         Try
             Assert.True(screen.Visible)
+            ' The wait window its constructor shows is gone once it has loaded.
+            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is WindowsApplication1.WaitForm AndAlso f.Visible)
             Assert.Equal(chosen, screen.pcImpexpOption)
         Finally
             screen.Dispose()
