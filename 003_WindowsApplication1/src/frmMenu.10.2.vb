@@ -175,4 +175,66 @@ Partial Public Class frmMenu
         frmAddressChangeMaster.Show()
         mnuAddressMast.Enabled = False
     End Sub
+    Private Sub mnukraexportincdslformat_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnukraexportincdslformat.ItemClick
+        Try
+            ' Only firm codes in this list get the export. Any other code falls through the Select
+            ' silently, with no message and no role check. The list is repeated in the NSDL
+            ' handler, and the two must be kept in step.
+            Select Case gCompanyinfo(16)
+                Case "0014", "0015", "0003", "0007", "0002", "0018", "0006", "0005", "0019", "0022", "0017", "0020", "0023", "0024", "0025", "0026", "0013", "0027", "0028", "0029", "0008", "0030", "0031", "0011", "0032", "0034", "0036", "0035", "0037", "0038", "0039", "0040", "0041", "0042"
+
+                    Dim lcCAN As String = "EXPORTKRAINCDSLFORMAT"
+                    Dim lcDisplayname As String = "Export KRA Details in CDSL format"
+
+                    ' The role check runs only after the firm-code gate, so unlisted firms never
+                    ' reach it.
+                    If Not Checkrole(lcCAN, lcDisplayname) Then
+                        Exit Sub
+                    End If
+
+                    MainformDisplay()
+                    frmexpdata.MdiParent = Me
+                    ' Both KRA items open the same frmexpdata instance. This string is what
+                    ' separates the CDSL export from the NSDL one.
+                    frmexpdata.pcImpExpOption = "KRA Details File Export"
+                    frmexpdata.Show()
+                    mnukraexportincdslformat.Enabled = False
+
+            End Select
+        Catch ex As Exception
+            ' Any exception from the role check or from opening the form is handed to
+            ' CatchOperations with this form, instead of escaping the menu handler.
+            CatchOperations(ex, Me)
+
+        End Try
+    End Sub
+
+    Private Sub mnukraexportinnsdlformat_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnukraexportinnsdlformat.ItemClick
+        Try
+            ' Same firm-code list as the CDSL handler; change both together.
+            Select Case gCompanyinfo(16)
+                Case "0014", "0015", "0003", "0007", "0002", "0018", "0006", "0005", "0019", "0022", "0017", "0020", "0023", "0024", "0025", "0026", "0013", "0027", "0028", "0029", "0008", "0030", "0031", "0011", "0032", "0034", "0036", "0035", "0037", "0038", "0039", "0040", "0041", "0042"
+
+                    Dim lcCAN As String = "EXPORTKRAINNSDLFORMAT"
+                    Dim lcDisplayname As String = "Export KRA Details in NSDL format"
+
+                    If Not Checkrole(lcCAN, lcDisplayname) Then
+                        Exit Sub
+                    End If
+
+                    MainformDisplay()
+                    frmexpdata.MdiParent = Me
+                    ' This differs from the CDSL handler only in role name, display name and this
+                    ' option string.
+                    frmexpdata.pcImpExpOption = "KRA Details File Export in NSDL Format"
+                    frmexpdata.Show()
+                    mnukraexportinnsdlformat.Enabled = False
+
+            End Select
+        Catch ex As Exception
+            CatchOperations(ex, Me)
+
+        End Try
+    End Sub
+
 End Class

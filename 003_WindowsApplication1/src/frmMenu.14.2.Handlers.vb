@@ -29,32 +29,6 @@ Partial Public Class frmMenu
         mnuImpDalvezoXml.Enabled = False
     End Sub
 
-    Private Sub mnuidbiexport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbiexport.ItemClick
-        MainformDisplay()
-        ' frmexpdata is a shared default instance, and pcImpExpOption must be set before Show.
-        ' Because the instance is shared, the last menu used decides the mode.
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "NORBENO Export"
-        frmexpdata.Show()
-        mnuidbiexport.Enabled = False
-    End Sub
-
-    Private Sub mnuRgClResponse_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRgClResponse.ItemClick
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "Client Import Response"
-        frmexpdata.Show()
-        mnuRgClResponse.Enabled = False
-    End Sub
-
-    Private Sub mnuRgDPThirdPartyExp_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRgDPThirdPartyExp.ItemClick
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "DP Third Party Export"
-        frmexpdata.Show()
-        mnuRgClResponse.Enabled = False
-    End Sub
-
     Private Sub mnuImpDalvezoSign_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoSign.ItemClick
         FrmDalvezoSignImport.MdiParent = Me
         FrmDalvezoSignImport.Show()

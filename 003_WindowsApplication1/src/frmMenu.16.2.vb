@@ -224,4 +224,58 @@ Partial Public Class frmMenu
         mnuPCRGroupMaster.Enabled = False
     End Sub
 
+    Private Sub mnuTestEmailRecordsList_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuTestEmailRecordsList.ItemClick
+        Dim lcMenuName As String = "TestEmailRecordsList"
+        Dim lcSpecname As String = "Test Email Records List"
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then Exit Sub
+
+        MainformDisplay()
+        frmexpdata.MdiParent = Me
+        ' The option text must match the name frmexpdata expects for this export. A role check and
+        ' MainformDisplay run first.
+        frmexpdata.pcImpExpOption = "Test Email Records"
+        frmexpdata.Show()
+        mnuTestEmailRecordsList.Enabled = False
+
+    End Sub
+
+    Private Sub mnuUtiProductPermission_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiProductPermission.ItemClick
+        Dim lcMenuName As String = "UTIPRODUCTEXPORT"
+        Dim lcSpecname As String = "Export Product Permission"
+
+        ' With the single-line form, MainformDisplay and the export screen are reached only after
+        ' the role check passes.
+        If Not Checkrole(lcMenuName, lcSpecname) Then Exit Sub
+
+        MainformDisplay()
+        ' frmexpdata is one default instance shared by several export items. Each one sets its own
+        ' pcImpExpOption text just before Show.
+        frmexpdata.MdiParent = Me
+        frmexpdata.pcImpExpOption = "UTI Product Permission"
+        frmexpdata.Show()
+        mnuUtiProductPermission.Enabled = False
+    End Sub
+
+    Private Sub mnucentralKYCexport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucentralKYCexport.ItemClick
+        Dim lcMenuName As String = "CENTRALKYCEXP"
+        Dim lcSpecname As String = "Export Central KYC"
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then Exit Sub
+
+        MainformDisplay()
+        frmexpdata.MdiParent = Me
+        frmexpdata.pcImpExpOption = "Central KYC Export"
+        frmexpdata.Show()
+        mnucentralKYCexport.Enabled = False
+    End Sub
+
+    Private Sub mnuRgDPModifiedExp_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRgDPModification.ItemClick
+        MainformDisplay()
+        frmexpdata.MdiParent = Me
+        frmexpdata.pcImpExpOption = "DP Modified Export"
+        frmexpdata.Show()
+        mnuRgDPModification.Enabled = False
+    End Sub
+
 End Class

@@ -16,27 +16,6 @@ Imports BarItem = DevExpress.XtraBars.BarItem
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' The role check comes first. If it fails, the handler returns before any window opens and the
-    ''' menu item stays enabled.
-    ''' </summary>
-    Private Sub mnuOmenesysPOAExport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuOmenesysPOAExport.ItemClick
-        Const cModule As String = "ExportOmenesysPOA"
-        Const cModule1 As String = "Export Omenesys POA"
-        If Checkrole(cModule, cModule1) = False Then Exit Sub
-        MainformDisplay()
-        ' frmexpdata is one window object shared by the Omenesys POA, E-Stamping, NACH and extra
-        ' brokerage export commands. Only the pcImpExpOption text set here tells it which export
-        ' to run.
-        frmexpdata.MdiParent = Me
-        ' The option is set before Show, so it is already in place when the window first appears.
-        frmexpdata.pcImpExpOption = "Export Omenesys POA"
-        frmexpdata.Show()
-        ' The item is disabled only after the role check passes and the window is shown. This
-        ' command cannot be run again while its window is open.
-        mnuOmenesysPOAExport.Enabled = False
-    End Sub
-
     Private Sub mnuRecieptExport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuRecieptExport.ItemClick
         frmReceiptFileExport.MdiParent = Me
         frmReceiptFileExport.Show()
@@ -103,42 +82,12 @@ Partial Public Class frmMenu
         mnuCKYCConsentsetting.Enabled = False
     End Sub
 
-    Private Sub mnuEstamping_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuEstamping.ItemClick
-
-        Const cModule As String = "Estampingexport"
-        Const cModule1 As String = ""
-        If Checkrole(cModule, cModule1) = False Then Exit Sub
-        ' MainformDisplay runs before the shared export window is given its option and shown, as
-        ' in the other frmexpdata commands.
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "Export E-Stamping"
-        frmexpdata.Show()
-        mnuEstamping.Enabled = False
-    End Sub
-
-    Private Sub mnuNachReport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuNachReport.ItemClick
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "Nach Export"
-        frmexpdata.Show()
-        mnuNachReport.Enabled = False
-    End Sub
-
     Private Sub mnuNachImp_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuNachImp.ItemClick
         ' There is no role check for the NACH import; anyone who can reach the menu opens it.
         frmImpData.MdiParent = Me
         frmImpData.pcImpexpOption = "NACH IMPORT"
         frmImpData.Show()
         mnuNachImp.Enabled = False
-    End Sub
-
-    Private Sub mnuextrabrokexport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuextrabrokexport.ItemClick
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "Export Extra Brokerage"
-        frmexpdata.Show()
-        mnuextrabrokexport.Enabled = False
     End Sub
 
     Private Sub mnuLdClientImport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuLdClientImport.ItemClick

@@ -140,26 +140,6 @@ Partial Public Class frmMenu
         mnuNSDLPOAmod.Enabled = False
     End Sub
 
-    Private Sub mnuUTIExportUIDDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTIExportUIDDetails.ItemClick
-        Dim pnAction As String = "EXPUTIUIDDETAILS"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        ' MainformDisplay runs before the export form is attached, as in the other export
-        ' handlers.
-        MainformDisplay()
-        ' Every export item shares this one default instance of frmexpdata. Only the clicked item
-        ' is disabled, so another export item can still assign its own option to the form while it
-        ' is open.
-        frmexpdata.MdiParent = Me
-        ' Visual Basic identifiers ignore case, so pcImpExpOption here and pcImpexpOption on
-        ' frmImpData are simply how each property is spelled on its own form.
-        frmexpdata.pcImpExpOption = "UTI Aadhar Details"
-        frmexpdata.Show()
-        mnuUTIExportUIDDetails.Enabled = False
-    End Sub
-
     Private Sub mnuImpUTIuidFile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpUTIuidFile.ItemClick
         Dim pnAction As String = "IMPUTIUIDFILE"
         Dim pnReason As String = ""
@@ -197,43 +177,6 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "Bulk Demat POA Import"
         frmImpData.Show()
         mnuImpUTIBulkDematPOA.Enabled = False
-    End Sub
-
-    Private Sub mnuUTIcdslmodification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTIcdslmodification.ItemClick
-        Dim pnAction As String = "UTICDSLMODIEXP"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        ' Same shared export instance; only the option string differs from the NSDL variant below.
-        frmexpdata.pcImpExpOption = "UTI CDSL Modification"
-        frmexpdata.Show()
-        mnuUTIcdslmodification.Enabled = False
-    End Sub
-
-    Private Sub mnuUTInsdlmodification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTInsdlmodification.ItemClick
-        Dim pnAction As String = "UTINSDLMODIEXP"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "UTI NSDL Modification"
-        frmexpdata.Show()
-        mnuUTInsdlmodification.Enabled = False
-    End Sub
-
-    Private Sub mnuNACHExportDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNACHExportDetails.ItemClick
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "NACH Export Details"
-        frmexpdata.Show()
-        mnuNACHExportDetails.Enabled = False
     End Sub
 
     Private Sub mnuImpNACHResponse_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpNACHResponse.ItemClick
@@ -276,30 +219,6 @@ Partial Public Class frmMenu
         frmComRptLet.Show()
     End Sub
 
-    Private Sub mnuBSEUCCExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBSEUCCExport.ItemClick
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "BSE UCC Export"
-        frmexpdata.Show()
-        mnuBSEUCCExport.Enabled = False
-    End Sub
-
-    Private Sub mnuNSEUCCExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSEUCCExport.ItemClick
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "NSE UCC Export"
-        frmexpdata.Show()
-        mnuNSEUCCExport.Enabled = False
-    End Sub
-
-    Private Sub mnuStampDutyExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuStampDutyExport.ItemClick
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "Stamp Duty Export"
-        frmexpdata.Show()
-        mnuStampDutyExport.Enabled = False
-    End Sub
-
     Private Sub mnuDPRecoveryModule_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDPRecoveryModule.ItemClick
         Dim pnAction As String = "DPRECOVERY"
         Dim pnReason As String = ""
@@ -310,33 +229,6 @@ Partial Public Class frmMenu
         frmDPRecovery.MdiParent = Me
         frmDPRecovery.Show()
         mnuDPRecoveryModule.Enabled = False
-    End Sub
-
-    Private Sub mnuSSLSMSFileExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSSLSMSFileExport.ItemClick
-        Dim pnAction As String = "SSLSMSEXPORT"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "SMS File Export"
-        frmexpdata.Show()
-        mnuSSLSMSFileExport.Enabled = False
-    End Sub
-
-    Private Sub mnuSIPclient_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSIPclient.ItemClick
-        Dim pnAction As String = "EXPORTSIPCLIENT"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "SIP Client Details"
-        frmexpdata.Show()
-        mnuSIPclient.Enabled = False
     End Sub
 
     Private Sub mnuImpStampDutyDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpStampDutyDetails.ItemClick
@@ -350,19 +242,6 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "Stamp Duty Details Import"
         frmImpData.Show()
         mnuImpStampDutyDetails.Enabled = False
-    End Sub
-
-    Private Sub mnuSSLClientDetailsExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSSLClientDetailsExport.ItemClick
-        Dim pnAction As String = "SSLCLIENTEXPORT"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        frmexpdata.MdiParent = Me
-        frmexpdata.pcImpExpOption = "SSL Client Details Export"
-        frmexpdata.Show()
-        mnuSSLClientDetailsExport.Enabled = False
     End Sub
 
     Private Sub mnuImpUTIRelIDBankFile_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpUTIRelIDBankFile.ItemClick
