@@ -417,7 +417,7 @@ Partial Public Class frmMenu
         frmexpdata.MdiParent = Me
         frmexpdata.pcImpExpOption = "DP Third Party Export"
         frmexpdata.Show()
-        mnuRgClResponse.Enabled = False
+        mnuRgDPThirdPartyExp.Enabled = False
     End Sub
 
     Private Sub mnuidbiexport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbiexport.ItemClick
