@@ -47,6 +47,23 @@ Public Class ExportTests
         End Try
     End Sub
 
+    ''' <summary>A Branch login opens it too, its role check answered through the service.</summary>
+    <Fact>
+    Public Sub ExportScreenOpensForABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = Masters.Opened("mnuExpCDSLFront", "frmexpdata", branch:=True)
+                Assert.False(opened.Button.Enabled)
+                Assert.Equal("BO Details for CDSL Front-Office", CStr(Masters.Member(opened.Screen, "pcImpExpOption")))
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then Masters.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>
     ''' The KRA exports open only for the companies their handlers list (0014 is one); for the seeded company, 0010,
     ''' the item does nothing.
