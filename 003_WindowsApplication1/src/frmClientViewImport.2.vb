@@ -511,7 +511,7 @@ Public Class frmClientViewImport
                 lcSql = lcSql & " Select tblAccounttype.cAccountDesc as CACCOUNTDESC, tblAccounttype.nAccounttype as nAccounttype "
                 lcSql = lcSql & " from tblAccounttype tblAccounttype Order by tblAccounttype.nAccounttype "
 
-                lctable = LD_FillLookUpCombo(leAcctType, lcSql, gcUserId, gcUserPass, gcDataString(0), lcexError)
+                lctable = LD_FillLookUpCombo(leAcctType, lcSql, gcUserId, gcUserPass, gcDataString(0))
 
             End With
 

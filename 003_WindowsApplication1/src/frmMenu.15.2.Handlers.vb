@@ -19,13 +19,6 @@ Partial Public Class frmMenu
         frmComRptLet.Show()
     End Sub
 
-    Private Sub MnuDebarredFileImport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MnuDebarredFileImport.ItemClick
-        FrmDalvezoImpDebarred.MdiParent = Me
-        FrmDalvezoImpDebarred.Show()
-        MnuDebarredFileImport.Enabled = False
-
-    End Sub
-
     Private Sub mnuImportDebarred_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImportDebarred.ItemClick
         MainformDisplay()
 
@@ -80,12 +73,6 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "Bulk Call Confirmation"
         frmImpData.Show()
         mnuBulkCallconfirmation.Enabled = False
-    End Sub
-
-    Private Sub mnuClientImportView_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuClientImportView.ItemClick
-        frmClientViewImport.MdiParent = Me
-        frmClientViewImport.Show()
-        mnuClientImportView.Enabled = False
     End Sub
 
 End Class

@@ -377,4 +377,16 @@ Partial Public Class frmMenu
         mnuPcrScanUpdate.Enabled = False
     End Sub
 
+    Private Sub mnuClientImportView_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuClientImportView.ItemClick
+        frmClientViewImport.MdiParent = Me
+        frmClientViewImport.Show()
+        mnuClientImportView.Enabled = False
+    End Sub
+
+    Private Sub MnuDebarredFileImport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MnuDebarredFileImport.ItemClick
+        FrmDalvezoImpDebarred.MdiParent = Me
+        FrmDalvezoImpDebarred.Show()
+        MnuDebarredFileImport.Enabled = False
+
+    End Sub
 End Class

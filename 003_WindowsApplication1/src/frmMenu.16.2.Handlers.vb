@@ -37,18 +37,6 @@ Partial Public Class frmMenu
         mnuDPS9ClientImport.Enabled = False
     End Sub
 
-    Private Sub mnudpclientimport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudpclientimport.ItemClick
-        Dim lcMenuName As String = "DPCLIENTIMPORT"
-        Dim lcSpecname As String = ""
-
-        If Not Checkrole(lcMenuName, lcSpecname) Then
-            Exit Sub
-        End If
-        frmDPClientImport.MdiParent = Me
-        frmDPClientImport.Show()
-        mnudpclientimport.Enabled = False
-    End Sub
-
     Private Sub mnuimpcdslcd11_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimpcdslcd11.ItemClick
         Dim lcMenuName As String = "IMPCDSLCD11"
         Dim lcSpecname As String = ""
@@ -233,19 +221,6 @@ Partial Public Class frmMenu
         mnuDalvezoBulkImp.Enabled = False
     End Sub
 
-    Private Sub mnuExpUtiNorkom_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuExpUtiNorkom.ItemClick
-        Dim lcMenuName As String = "EXPUTIFILES"
-        Dim lcSpecname As String = ""
-
-        If Not Checkrole(lcMenuName, lcSpecname) Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        frmutiExportNorkom.MdiParent = Me
-        frmutiExportNorkom.Show()
-        mnuExpUtiNorkom.Enabled = False
-    End Sub
-
     Private Sub mnuCDDDocMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDDDocMaster.ItemClick
         frmCDDDocMaster.MdiParent = Me
         frmCDDDocMaster.Show()
@@ -262,12 +237,6 @@ Partial Public Class frmMenu
         FrmFatcaModification.MdiParent = Me
         FrmFatcaModification.Show()
         mnuFATCAModification.Enabled = False
-    End Sub
-
-    Private Sub mnuImportKRADetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImportKRADetails.ItemClick
-        frmImportKRADetails.MdiParent = Me
-        frmImportKRADetails.Show()
-        mnuImportKRADetails.Enabled = False
     End Sub
 
     Private Sub mnuimputi90fieldsdata_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimputi90fieldsdata.ItemClick

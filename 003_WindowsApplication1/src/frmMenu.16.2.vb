@@ -224,4 +224,34 @@ Partial Public Class frmMenu
         mnuPCRGroupMaster.Enabled = False
     End Sub
 
+    Private Sub mnuImportKRADetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImportKRADetails.ItemClick
+        frmImportKRADetails.MdiParent = Me
+        frmImportKRADetails.Show()
+        mnuImportKRADetails.Enabled = False
+    End Sub
+
+    Private Sub mnuExpUtiNorkom_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuExpUtiNorkom.ItemClick
+        Dim lcMenuName As String = "EXPUTIFILES"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        MainformDisplay()
+        frmutiExportNorkom.MdiParent = Me
+        frmutiExportNorkom.Show()
+        mnuExpUtiNorkom.Enabled = False
+    End Sub
+
+    Private Sub mnudpclientimport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudpclientimport.ItemClick
+        Dim lcMenuName As String = "DPCLIENTIMPORT"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        frmDPClientImport.MdiParent = Me
+        frmDPClientImport.Show()
+        mnudpclientimport.Enabled = False
+    End Sub
 End Class

@@ -22,19 +22,6 @@ Partial Public Class frmMenu
         mnuPOAmodification.Enabled = False
     End Sub
 
-    Private Sub mnuimpckycdata_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuimpckycdata.ItemClick
-        Dim pnAction As String = "IMPCKYCDATA"
-        Dim pnReason As String = ""
-        ' Same role gate as above; a refusal leaves the menu item enabled.
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        frmImportCkycData.MdiParent = Me
-        frmImportCkycData.Show()
-        mnuimpckycdata.Enabled = False
-
-    End Sub
-
     Private Sub mnuInstitutionalClient_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstitutionalClient.ItemClick
         frmInstitutionalClient.MdiParent = Me
         frmInstitutionalClient.Show()
