@@ -32,4 +32,40 @@ Public Class FileImportTests
         Return (menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed), button)
     End Function
 
+    ''' <summary>
+    ''' DP Client Import lists the depository's back-office clients that the client tables don't hold; the ticked ones
+    ''' become clients (SP_DPClientImport) and are listed no more; Import with none ticked is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub DpClientImportMakesTheTickedBackOfficeClientsClients()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnudpclientimport", "frmDPClientImport", shown)
+        Dim screen = opened.Screen
+        Try
+            Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbDPOption").Text = "CDSL"
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientImport")
+            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client BO ID"))).ToList()
+            OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnrefresh").PerformClick())
+            Assert.Contains("1234567800001461", listed())
+            Assert.Contains("1234567800001462", listed())
+            shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnimport").PerformClick())
+            Assert.Equal({"Do You Want To Import", "No Records Selected"}, shown)
+            For Each boid In {"1234567800001461", "1234567800001462"}
+                grid.SetRowCellValue(listed().IndexOf(boid), "Select", 1)
+            Next
+            shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnimport").PerformClick())
+            Assert.Equal({"Do You Want To Import", "2 Client(s) Imported"}, shown)
+            Dim kept = OtherMastersTests.Rows("select m.cclientcode, m.cclientname, m.naccounttype, d.cclientboid from tblclmast m join tblcdslcldetails d on d.ncommonclientnumber = m.ncommonclientnumber where m.cclientcode like '12345678000014%' order by 1")
+            Assert.Equal({"1234567800001461:MEERA IYER:2:1234567800001461", "1234567800001462:ROHIT SEN:2:1234567800001462"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+            OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnrefresh").PerformClick())
+            Assert.DoesNotContain("1234567800001461", listed())
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    Private Shared Function Field(Of T)(screen As Form, name As String) As T
+        Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
+    End Function
+
 End Class
