@@ -141,12 +141,6 @@ Partial Public Class frmMenu
         mnuextrabrokexport.Enabled = False
     End Sub
 
-    Private Sub mnuLdClientImport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuLdClientImport.ItemClick
-        frmLDClientImport.MdiParent = Me
-        frmLDClientImport.Show()
-        mnuLdClientImport.Enabled = False
-    End Sub
-
     Private Sub mnuCommDetailsMod_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCommDetailsMod.ItemClick
         ' The role key passed here is CommodityDetailsMod; the second argument is empty, as in
         ' most commands in this file.

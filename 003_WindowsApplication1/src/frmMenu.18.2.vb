@@ -158,4 +158,10 @@ Partial Public Class frmMenu
         frmclmastinst.Show()
         mnuinstclmastnew.Enabled = False
     End Sub
+
+    Private Sub mnuLdClientImport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuLdClientImport.ItemClick
+        frmLDClientImport.MdiParent = Me
+        frmLDClientImport.Show()
+        mnuLdClientImport.Enabled = False
+    End Sub
 End Class

@@ -653,7 +653,31 @@ End Namespace
 Namespace DevExpress.XtraGrid
     ''' <summary>A summary of each group of a grid view, shown under one of its columns in the group footer.</summary>
     Public Class GridGroupSummaryItem
-        Inherits Columns.GridColumnSummaryItem
+        Inherits GridSummaryItem
         Public Property ShowInGroupColumnFooter As Columns.GridColumn
+        Public Sub New()
+        End Sub
+        Public Sub New(summaryType As Data.SummaryItemType, fieldName As String, showInGroupColumnFooter As Columns.GridColumn, displayFormat As String)
+            MyBase.New(summaryType, fieldName, displayFormat)
+            Me.ShowInGroupColumnFooter = showInGroupColumnFooter
+        End Sub
+    End Class
+
+    ''' <summary>A summary item of a column or of a group, as the designers name its kinds.</summary>
+    Public Class GridSummaryItem
+        Inherits Columns.GridColumnSummaryItem
+        Public Sub New()
+        End Sub
+        Public Sub New(summaryType As Data.SummaryItemType, fieldName As String, displayFormat As String)
+            MyBase.New(summaryType, fieldName, displayFormat)
+        End Sub
+    End Class
+
+    ''' <summary>A column's footer summary of the given kind.</summary>
+    Public Class GridColumnSummaryItem
+        Inherits GridSummaryItem
+        Public Sub New(summaryType As Data.SummaryItemType)
+            MyBase.New(summaryType, "", "")
+        End Sub
     End Class
 End Namespace

@@ -12,6 +12,7 @@ Public Class FileImportTests
     <InlineData("mnuExpUtiNorkom", "frmutiExportNorkom")>
     <InlineData("mnudpclientimport", "frmDPClientImport")>
     <InlineData("MnuDebarredFileImport", "FrmDalvezoImpDebarred")>
+    <InlineData("mnuLdClientImport", "frmLDClientImport")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim shown As List(Of String) = Nothing
         Dim opened = OpenFromMenu(item, screen, shown)
@@ -60,6 +61,43 @@ Public Class FileImportTests
             OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnrefresh").PerformClick())
             Assert.DoesNotContain("1234567800001461", listed())
         Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' LD Client Import lists the firm's back-office clients that its client details don't hold; Import ticks the codes
+    ''' a file lists (one a line) and names those it doesn't find; Save makes the ticked ones the firm's clients
+    ''' (sp_LDClientImport), shows its log and lists them no more.
+    ''' </summary>
+    <Fact>
+    Public Sub LdClientImportMakesTheClientsAFileNamesClients()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuLdClientImport", "frmLDClientImport", shown)
+        Dim screen = opened.Screen
+        Dim list = IO.Path.GetTempFileName()
+        Try
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirmNumber").EditValue = "1"
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientList")
+            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client Code"))).ToList()
+            OtherMastersTests.Click(screen, "Refresh")
+            Assert.Contains("LC1461", listed())
+            Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkSelectAll").Checked = False
+            IO.File.WriteAllLines(list, {"LC1461", "LC1463", "ZZ1469"})
+            shown = OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Import").PerformClick(), file:=list)
+            Assert.Contains("Client code not found : ZZ1469, ", shown)
+            Dim ticked = Enumerable.Range(0, grid.RowCount).Where(Function(r) CInt(grid.GetRowCellValue(r, "NSEL")) = 1).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client Code"))).ToArray()
+            Assert.Equal({"LC1461", "LC1463"}, ticked)
+            shown = OtherMastersTests.Click(screen, "Save")
+            Assert.Equal({"Data Imported Successfully"}, shown)
+            Dim kept = OtherMastersTests.Rows("select m.cclientname, d.cfirmnumber, d.cowncode from tblclmast m join tblldcldetails d on d.ncommonclientnumber = m.ncommonclientnumber where d.cowncode like 'LC146%' order by 3")
+            Assert.Equal({"LATA CHAWLA:1:LC1461", "NEHA BOSE:1:LC1463"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+            Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grErrorList").DataSource, DataTable)
+            Assert.Equal({"LC1461:Imported", "LC1463:Imported"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("Client Code") & ":" & r("Status")).ToArray())
+            Assert.DoesNotContain("LC1461", listed())
+            Assert.Contains("LC1462", listed())
+        Finally
+            IO.File.Delete(list)
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
