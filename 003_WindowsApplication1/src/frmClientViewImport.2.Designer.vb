@@ -410,4 +410,31 @@ Partial Class frmClientViewImport
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents chkSelectAll As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grconClientViewImport As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwClientViewImport As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblAccountType As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents leAcctType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents cmdSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grconImportStats As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwImportStats As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents col_TransId As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_FileName As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_Date As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_ClientCode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_Firmnumber As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_Holder As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_UserName As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_Status As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents col_Info As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repMemedit_Info As DevExpress.XtraEditors.Repository.RepositoryItemMemoExEdit
+    Friend WithEvents lblFirm As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents leFirmNumber As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents cmboption As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents chkTransmit As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
 End Class

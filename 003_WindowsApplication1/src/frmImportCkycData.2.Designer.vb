@@ -292,4 +292,25 @@ Partial Class frmImportCkycData
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grConMain As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwMain As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdImport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbOption As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbHolder As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmdFile As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents hylnkSampleFile As DevExpress.XtraEditors.HyperLinkEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbRecordIDField As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmdExcel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblTSRecno As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTrecno As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblsucess As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lbltotal As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkModified As DevExpress.XtraEditors.CheckEdit
 End Class

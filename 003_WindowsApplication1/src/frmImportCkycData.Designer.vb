@@ -12,7 +12,6 @@ Partial Class frmImportCkycData
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -295,24 +294,4 @@ Partial Class frmImportCkycData
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
-    Friend WithEvents grConMain As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grVwMain As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
-    Friend WithEvents cmdImport As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents cmbOption As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents cmbHolder As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents cmdFile As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents hylnkSampleFile As DevExpress.XtraEditors.HyperLinkEdit
-    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents cmbRecordIDField As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents cmdExcel As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents lblTSRecno As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblTrecno As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblsucess As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lbltotal As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents chkModified As DevExpress.XtraEditors.CheckEdit
 End Class

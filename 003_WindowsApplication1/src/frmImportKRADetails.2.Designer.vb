@@ -218,4 +218,17 @@ Partial Class frmImportKRADetails
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents stcLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents cboOption As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents stcTextController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents ctxtPAN As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GrConKRADetails As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwKRADetails As DevExpress.XtraGrid.Views.Grid.GridView
 End Class

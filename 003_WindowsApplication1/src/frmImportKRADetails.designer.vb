@@ -12,7 +12,6 @@ Partial Class frmImportKRADetails
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -225,16 +224,4 @@ Partial Class frmImportKRADetails
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
-    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents cmdSave As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents stcLabelController As DevExpress.XtraEditors.StyleController
-    Friend WithEvents cboOption As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents stcTextController As DevExpress.XtraEditors.StyleController
-    Friend WithEvents ctxtPAN As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents GrConKRADetails As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grvwKRADetails As DevExpress.XtraGrid.Views.Grid.GridView
 End Class

@@ -19,7 +19,6 @@ Partial Class frmutiExportNorkom
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -288,20 +287,4 @@ Partial Class frmutiExportNorkom
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents ddpEndDate As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents chkEditEntireDt As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents ddpStartDate As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents chkmodifieddata As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
-    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents cmbOption As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents cmdExport As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ntxtbatchno As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents nchkboth As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents Stylelbl As DevExpress.XtraEditors.StyleController
 End Class
