@@ -79,3 +79,59 @@ BEGIN
   END LOOP;
   oresult := '99';
 END $$;
+
+-- Import CKYC Data (frmImportCkycData): the CSV file the screen sent by FTP into the import folder (utl_file_dir) names
+-- each client by the record id chosen (B: back-office code, T: terminal id, F: form code, the client code) with its
+-- CKYC number, after a header line (the sample file the screen asks for); the number is kept for the holder chosen
+-- in the client's KRA details. Each line's outcome goes to the import log; the answer gives the total and the count
+-- kept after the message, '$'-separated.
+ALTER TABLE zensatro.tblccmkracldetails ADD COLUMN IF NOT EXISTS cckycno varchar(4000);
+CREATE TABLE zensatro.tbltemprgrimpdata (cstatus varchar(100), cdata1 varchar(4000), cdata2 varchar(4000),
+    cdata3 varchar(4000), cdata4 varchar(4000));
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
+(1464, 'CK1464', 'PRIYA NAIR', current_date, 1), (1465, 'CK1465', 'ARUN DAS', current_date, 1);
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode, cterminalid) VALUES
+(1464, 'HO', '1', 'BO1464', 'T1464'), (1465, 'HO', '1', 'BO1465', 'T1465');
+INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, centitycode) VALUES (1464, 1, 'CVLKRA');
+
+CREATE PROCEDURE zensatro.sp_bulkckycimport(OUT oresult varchar, icimportfile varchar, inholder numeric,
+    icrecordid varchar, icsamplefile varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcfield varchar := CASE icrecordid WHEN 'T' THEN 'Terminal ID' WHEN 'F' THEN 'Form Code' ELSE 'Back Office Code' END;
+  r text[];
+  n numeric;
+  lnline integer := 0;
+  lntotal integer := 0;
+  lnkept integer := 0;
+BEGIN
+  IF icsamplefile = 'Y' THEN
+    oresult := '99' || lcfield || ',CKYC Number';
+    RETURN;
+  END IF;
+  DELETE FROM zensatro.tbltemprgrimpdata;
+  FOR r IN SELECT * FROM zensatro.read_import_file((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), icimportfile) LOOP
+    lnline := lnline + 1;
+    CONTINUE WHEN lnline = 1;
+    lntotal := lntotal + 1;
+    n := NULL;
+    IF icrecordid = 'F' THEN
+      SELECT ncommonclientnumber INTO n FROM zensatro.tblclmast WHERE cclientcode = btrim(r[1]);
+    ELSE
+      SELECT ncommonclientnumber INTO n FROM zensatro.tblldcldetails
+      WHERE btrim(r[1]) = CASE WHEN icrecordid = 'T' THEN cterminalid ELSE cowncode END;
+    END IF;
+    IF n IS NULL OR coalesce(btrim(r[2]), '') = '' THEN
+      INSERT INTO zensatro.tbltemprgrimpdata (cstatus, cdata1, cdata2)
+        VALUES ('Failure', btrim(r[1]), CASE WHEN n IS NULL THEN 'Client not found' ELSE 'CKYC Number is blank' END);
+      CONTINUE;
+    END IF;
+    UPDATE zensatro.tblccmkracldetails SET cckycno = btrim(r[2]) WHERE ncommonclientnumber = n AND nholder = inholder;
+    IF NOT FOUND THEN
+      INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, cckycno) VALUES (n, inholder, btrim(r[2]));
+    END IF;
+    INSERT INTO zensatro.tbltemprgrimpdata (cstatus, cdata1, cdata2) VALUES ('Success', btrim(r[1]), 'CKYC Number updated');
+    lnkept := lnkept + 1;
+  END LOOP;
+  oresult := '99CKYC Data Imported$' || lntotal || '$' || lnkept;
+END $$;

@@ -102,6 +102,40 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Import CKYC Data: File sends the CSV file (header, then back-office code and CKYC number a line) by FTP, Import
+    ''' keeps each known client's number for the holder chosen (SP_BULKCKYCIMPORT) and lists each line's outcome with
+    ''' the counts.
+    ''' </summary>
+    <Fact>
+    Public Sub CkycImportKeepsTheNumbersAFileGivesForTheHolder()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuimpckycdata", "frmImportCkycData", shown)
+        Dim screen = opened.Screen
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "ckyc1464.csv")
+        Try
+            Assert.Equal("CKYC Data", Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbOption").Text)
+            Assert.Equal("Back Office Code", Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbRecordIDField").Text)
+            Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbHolder").Text = "1"
+            IO.File.WriteAllLines(file, {"Back Office Code,CKYC Number", "BO1464,30012345678901", "BO1465,30012345678902", "BO1469,30012345678903"})
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdFile").PerformClick(), file:=file)
+                Assert.Contains("ckyc1464.csv", ftp.Received)
+            End Using
+            shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdImport").PerformClick())
+            Assert.Equal({"Do You Want To Import", "CKYC Data Imported"}, shown)
+            Assert.Equal("3", Field(Of DevExpress.XtraEditors.LabelControl)(screen, "lblTrecno").Text)
+            Assert.Equal("2", Field(Of DevExpress.XtraEditors.LabelControl)(screen, "lblTSRecno").Text)
+            Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grConMain").DataSource, DataTable)
+            Assert.Equal({"Success:BO1464", "Success:BO1465", "Failure:BO1469"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("Status") & ":" & r("Back Office Code")).ToArray())
+            Dim kept = OtherMastersTests.Rows("select ncommonclientnumber, nholder, cckycno from tblccmkracldetails where ncommonclientnumber in (1464, 1465) order by 1")
+            Assert.Equal({"1464:1:30012345678901", "1465:1:30012345678902"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+        Finally
+            IO.File.Delete(file)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
         Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
