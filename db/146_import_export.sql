@@ -135,3 +135,48 @@ BEGIN
   END LOOP;
   oresult := '99CKYC Data Imported$' || lntotal || '$' || lnkept;
 END $$;
+
+-- Import UN sanctioned list (FrmDalvezoImpDebarred): the UN Security Council's consolidated list (an XML file of
+-- CONSOLIDATED_LIST/INDIVIDUALS/INDIVIDUAL entries, each with its DATAID and FIRST_NAME .. FOURTH_NAME) that the screen
+-- sent by FTP into the import folder; SP_READXML lists the firm's clients whose name is a listed name (a 100% match)
+-- with their details, and logs the file read.
+CREATE TABLE zensatro.tbltempccmimpdebarred (dataid varchar(20), clientname varchar(4000), clientcode varchar(20),
+    branchcode varchar(20), firmnumber varchar(10), pannumber varchar(20), passportnumber varchar(40), address1 varchar(4000),
+    address2 varchar(4000), address3 varchar(4000), city varchar(100), state varchar(100), country varchar(100),
+    pin varchar(20), primaryemail varchar(200), secondaryemail varchar(200), mobileno varchar(40), dob date,
+    stdisdcode varchar(20), tel1 varchar(40), tel2 varchar(40), tel3 varchar(40), fax varchar(40), activationdate date,
+    activationstatus varchar(20), modifieddt timestamp);
+CREATE TABLE zensatro.tblccmdbudet (user_name varchar(100), file_name varchar(400), dt_consolited varchar(40),
+    export_date timestamp);
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
+(1466, 'UN1466', 'RAVI KUMAR SHARMA', current_date, 1), (1467, 'UN1467', 'KIRAN MEHTA', current_date, 1);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber, cmobilenumber) VALUES
+(1466, 'ABCPS1466K', '9800001466'), (1467, 'ABCPM1467L', '9800001467');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES
+(1466, 'HO', '1', 'UN1466'), (1467, 'HO', '1', 'UN1467');
+CREATE SCHEMA pk_debarredxmlimport;
+GRANT USAGE ON SCHEMA pk_debarredxmlimport TO dba;
+CREATE PROCEDURE pk_debarredxmlimport.sp_readxml(OUT oresult varchar, icxmlfilename varchar, icxmldirectory varchar,
+    icfirmnumber varchar, icresponsefilename varchar, icusername varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  doc xml := replace(pg_read_file(rtrim((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), '/') || '/'
+      || icxmlfilename), U&'\FEFF', '')::xml;
+  lnlisted integer;
+BEGIN
+  DELETE FROM zensatro.tbltempccmimpdebarred;
+  SELECT count(*) INTO lnlisted FROM unnest(xpath('//INDIVIDUAL', doc));
+  INSERT INTO zensatro.tbltempccmimpdebarred (dataid, clientname, clientcode, branchcode, firmnumber, pannumber,
+      mobileno, modifieddt)
+  SELECT u.dataid, m.cclientname, m.cclientcode, l.cbranchcode, l.cfirmnumber, d.cpannumber, d.cmobilenumber, now()
+  FROM (SELECT (xpath('/*/DATAID/text()', i))[1]::text AS dataid,
+               upper(concat_ws(' ', (xpath('/*/FIRST_NAME/text()', i))[1]::text, (xpath('/*/SECOND_NAME/text()', i))[1]::text,
+                   (xpath('/*/THIRD_NAME/text()', i))[1]::text, (xpath('/*/FOURTH_NAME/text()', i))[1]::text)) AS name
+        FROM unnest(xpath('//INDIVIDUAL', doc)) AS i) u
+  JOIN zensatro.tblclmast m ON upper(trim(m.cclientname)) = u.name
+  JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = m.ncommonclientnumber
+      AND (coalesce(icfirmnumber, '') = '' OR l.cfirmnumber = icfirmnumber)
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber;
+  INSERT INTO zensatro.tblccmdbudet VALUES (icusername, icxmlfilename, lnlisted::varchar, now());
+  oresult := '99' || lnlisted || ' listed individual(s) read';
+END $$;

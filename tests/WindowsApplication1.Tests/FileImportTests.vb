@@ -136,6 +136,39 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Import UN sanctioned list: the file picked (the UN consolidated list's XML) goes by FTP, Import reads it
+    ''' (PK_DebarredXmlImport.SP_ReadXML) and lists the firm's clients whose name it lists; the Details tab logs the file.
+    ''' </summary>
+    <Fact>
+    Public Sub DebarredImportListsTheClientsTheSanctionsListNames()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("MnuDebarredFileImport", "FrmDalvezoImpDebarred", shown)
+        Dim screen = opened.Screen
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "unlist1466.xml")
+        Try
+            IO.File.WriteAllText(file, "<CONSOLIDATED_LIST><INDIVIDUALS>" &
+                "<INDIVIDUAL><DATAID>6908001</DATAID><FIRST_NAME>RAVI</FIRST_NAME><SECOND_NAME>KUMAR</SECOND_NAME><THIRD_NAME>SHARMA</THIRD_NAME></INDIVIDUAL>" &
+                "<INDIVIDUAL><DATAID>6908002</DATAID><FIRST_NAME>JOHN</FIRST_NAME><SECOND_NAME>DOE</SECOND_NAME></INDIVIDUAL>" &
+                "</INDIVIDUALS></CONSOLIDATED_LIST>")
+            Dim pick = Field(Of DevExpress.XtraEditors.ButtonEdit)(screen, "butedit_ImportFile")
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                OtherMastersTests.Doing(Sub() pick.PerformClick(pick.Properties.Buttons(0)), file:=file)
+                Assert.Equal(file, pick.Text)
+                shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "but_Import").PerformClick())
+                Assert.Contains("unlist1466.xml", ftp.Received)
+            End Using
+            Assert.Equal({"2 listed individual(s) read"}, shown)
+            Dim found = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "GrConDalvezoImport").DataSource, DataTable)
+            Assert.Equal({"6908001:UN1466:RAVI KUMAR SHARMA:ABCPS1466K"}, found.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r("DATAID"), r("Client Code"), r("Client Name"), r("Pan Number"))).ToArray())
+            Dim log = OtherMastersTests.Rows("select user_name, dt_consolited from tblccmdbudet where file_name = 'unlist1466.xml'")
+            Assert.Equal({"CCMADMIN:2"}, log.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+        Finally
+            IO.File.Delete(file)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
         Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
