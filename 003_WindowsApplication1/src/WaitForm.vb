@@ -25,7 +25,7 @@ Public Class WaitForm
         End Set
     End Property
 
-    Public Shared Property Instance(Optional ByVal pCaption As Object = Nothing, Optional ByVal pOwner As Form = Nothing) As Object
+    Public Shared Property Instance(Optional ByVal pCaption As Object = Nothing, Optional ByVal pOwner As Object = Nothing) As Object
         Get
             If moWaitForm Is Nothing OrElse moWaitForm.IsDisposed Then moWaitForm = New WaitForm
             Return moWaitForm

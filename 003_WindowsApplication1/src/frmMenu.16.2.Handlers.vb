@@ -63,18 +63,6 @@ Partial Public Class frmMenu
         mnuNSDLClientImport.Enabled = False
     End Sub
 
-    Private Sub mnuFATCAdetailsExp_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFATCAdetailsExp.ItemClick
-        Dim lcMenuName As String = "FATCAEXPORT"
-        Dim lcSpecname As String = ""
-
-        If Not Checkrole(lcMenuName, lcSpecname) Then
-            Exit Sub
-        End If
-        frmFatcaDetailsExport.MdiParent = Me
-        frmFatcaDetailsExport.Show()
-        mnuFATCAdetailsExp.Enabled = False
-    End Sub
-
     Private Sub mnuUtiProductPermission_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUtiProductPermission.ItemClick
         Dim lcMenuName As String = "UTIPRODUCTEXPORT"
         Dim lcSpecname As String = "Export Product Permission"

@@ -254,4 +254,16 @@ Partial Public Class frmMenu
         frmDPClientImport.Show()
         mnudpclientimport.Enabled = False
     End Sub
+
+    Private Sub mnuFATCAdetailsExp_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFATCAdetailsExp.ItemClick
+        Dim lcMenuName As String = "FATCAEXPORT"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        frmFatcaDetailsExport.MdiParent = Me
+        frmFatcaDetailsExport.Show()
+        mnuFATCAdetailsExp.Enabled = False
+    End Sub
 End Class

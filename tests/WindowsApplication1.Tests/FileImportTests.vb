@@ -13,6 +13,7 @@ Public Class FileImportTests
     <InlineData("mnudpclientimport", "frmDPClientImport")>
     <InlineData("MnuDebarredFileImport", "FrmDalvezoImpDebarred")>
     <InlineData("mnuLdClientImport", "frmLDClientImport")>
+    <InlineData("mnuFATCAdetailsExp", "frmFatcaDetailsExport")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim shown As List(Of String) = Nothing
         Dim opened = OpenFromMenu(item, screen, shown)
