@@ -54,4 +54,25 @@ Partial Class FrmDalvezoImporting
     Friend WithEvents rdogrpStatus As DevExpress.XtraEditors.RadioGroup
     Friend WithEvents grpCtrlDate As DevExpress.XtraEditors.GroupControl
     Friend WithEvents dte_Todate As DevExpress.XtraEditors.DateEdit
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents dte_Fromdate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dckpnl_Parameter As DevExpress.XtraBars.Docking.DockPanel
+    Friend WithEvents DockPanel1_Container As DevExpress.XtraBars.Docking.ControlContainer
+    Friend WithEvents dckpnl_Import As DevExpress.XtraBars.Docking.DockPanel
+    Friend WithEvents ControlContainer1 As DevExpress.XtraBars.Docking.ControlContainer
+    Friend WithEvents tabpgFile As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents webbrwXmlData As System.Windows.Forms.WebBrowser
+    Friend WithEvents hideContainerLeft As DevExpress.XtraBars.Docking.AutoHideContainer
+    Friend WithEvents RadioGrpImportInv As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents lblRejectcount As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblSuccesscount As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblRejectstatus As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblSuccessStatus As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnSignatureImport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents tabSignGrid As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GrconSignstatus As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GrvwSignStatus As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents chkModifiedFlag As DevExpress.XtraEditors.CheckEdit
 End Class

@@ -12,31 +12,10 @@ Partial Public Class FrmDalvezoImporting
     Implements IMenuDetails
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
-    Friend WithEvents dte_Fromdate As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents dckpnl_Parameter As DevExpress.XtraBars.Docking.DockPanel
-    Friend WithEvents DockPanel1_Container As DevExpress.XtraBars.Docking.ControlContainer
-    Friend WithEvents dckpnl_Import As DevExpress.XtraBars.Docking.DockPanel
-    Friend WithEvents ControlContainer1 As DevExpress.XtraBars.Docking.ControlContainer
-    Friend WithEvents tabpgFile As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents webbrwXmlData As System.Windows.Forms.WebBrowser
-    Friend WithEvents hideContainerLeft As DevExpress.XtraBars.Docking.AutoHideContainer
     ''' <summary>
     ''' Radio group item values are compared by value when read back, so renaming an item's value
     ''' affects any code that checks the selection.
     ''' </summary>
-    Friend WithEvents RadioGrpImportInv As DevExpress.XtraEditors.RadioGroup
-    Friend WithEvents lblRejectcount As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblSuccesscount As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblRejectstatus As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblSuccessStatus As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents btnSignatureImport As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents tabSignGrid As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents GrconSignstatus As DevExpress.XtraGrid.GridControl
-    Friend WithEvents GrvwSignStatus As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents chkModifiedFlag As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents tbpagAutoDelLog As DevExpress.XtraTab.XtraTabPage
     Friend WithEvents grconAutoDeleteLog As DevExpress.XtraGrid.GridControl
     Friend WithEvents grvwAutoDeleteLog As DevExpress.XtraGrid.Views.Grid.GridView

@@ -16,19 +16,6 @@ Imports DevExpress.Utils
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuImpDalvezoXml_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoXml.ItemClick
-        Dim FChecker As Boolean
-        ' If Check_Checker returns False, the import form is not opened and the menu item stays
-        ' enabled.
-        FChecker = Check_Checker("M", "Y")
-        If FChecker = False Then
-            Exit Sub
-        End If
-        FrmDalvezoImporting.MdiParent = Me
-        FrmDalvezoImporting.Show()
-        mnuImpDalvezoXml.Enabled = False
-    End Sub
-
     Private Sub mnuidbiexport_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuidbiexport.ItemClick
         MainformDisplay()
         ' frmexpdata is a shared default instance, and pcImpExpOption must be set before Show.

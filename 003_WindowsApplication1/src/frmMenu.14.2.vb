@@ -404,4 +404,16 @@ Partial Public Class frmMenu
         mnuDalvezoPCR.Enabled = False
     End Sub
 
+    Private Sub mnuImpDalvezoXml_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoXml.ItemClick
+        Dim FChecker As Boolean
+        ' If Check_Checker returns False, the import form is not opened and the menu item stays
+        ' enabled.
+        FChecker = Check_Checker("M", "Y")
+        If FChecker = False Then
+            Exit Sub
+        End If
+        FrmDalvezoImporting.MdiParent = Me
+        FrmDalvezoImporting.Show()
+        mnuImpDalvezoXml.Enabled = False
+    End Sub
 End Class

@@ -16,6 +16,7 @@ Namespace DevExpress.XtraBars
         Caption
         CaptionInMenu
         CaptionGlyph
+        CaptionInControl
     End Enum
 
     Public Enum BarItemLinkAlignment

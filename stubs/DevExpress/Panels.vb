@@ -274,6 +274,15 @@ Namespace DevExpress.XtraBars.Docking
 
     Public Class DockPanelOptions
         Public Property ShowCloseButton As Boolean = True
+        Public Property AllowDockFill As Boolean = True
+        Public Property AllowDockRight As Boolean = True
+        Public Property AllowDockTop As Boolean = True
+        Public Property AllowFloating As Boolean = True
+    End Class
+
+    ''' <summary>The strip at a side of the form where auto-hidden panels wait.</summary>
+    Public Class AutoHideContainer
+        Inherits Panel
     End Class
 
     ''' <summary>The client area of a dock panel.</summary>
@@ -291,6 +300,16 @@ Namespace DevExpress.XtraBars.Docking
 
     Public Delegate Sub DockPanelCancelEventHandler(sender As Object, e As DockPanelCancelEventArgs)
 
+    Public Class DockPanelEventArgs
+        Inherits EventArgs
+        Public Sub New(panel As DockPanel)
+            Me.Panel = panel
+        End Sub
+        Public ReadOnly Property Panel As DockPanel
+    End Class
+
+    Public Delegate Sub DockPanelEventHandler(sender As Object, e As DockPanelEventArgs)
+
     ''' <summary>A panel docked at a side of its form; Visibility shows, hides or slides it away.</summary>
     Public Class DockPanel
         Inherits Panel
@@ -303,8 +322,12 @@ Namespace DevExpress.XtraBars.Docking
         Public Property DockVertical As DefaultBoolean
         Public Property FloatLocation As Point
         Public Property FloatSize As Size
+        Public Property SavedDock As DockingStyle
+        Public Property SavedIndex As Integer
         Public Event ClosingPanel As DockPanelCancelEventHandler
         Public Event ClosedPanel As EventHandler
+        ''' <summary>An auto-hidden panel has slid out.</summary>
+        Public Event Expanded As DockPanelEventHandler
 
         Public Sub New()
             Appearance.Bind(Me)
@@ -334,8 +357,14 @@ Namespace DevExpress.XtraBars.Docking
             Visibility = DockVisibility.AutoHide
         End Sub
 
+        ''' <summary>Slides the auto-hidden panel away at once.</summary>
+        Public Sub HideImmediately()
+            HideSliding()
+        End Sub
+
         Public Sub ShowSliding()
             Visible = True
+            RaiseEvent Expanded(Me, New DockPanelEventArgs(Me))
         End Sub
 
         Public Shadows Sub Close()
@@ -353,6 +382,7 @@ Namespace DevExpress.XtraBars.Docking
         Implements ISupportInitialize
         Private _form As ContainerControl
         Public ReadOnly Property RootPanels As New DockPanelCollection
+        Public ReadOnly Property AutoHideContainers As New List(Of AutoHideContainer)
         Public ReadOnly Property TopZIndexControls As New List(Of String)
         Public Property MenuManager As Object
         Public Sub New()
@@ -368,6 +398,12 @@ Namespace DevExpress.XtraBars.Docking
                 _form = value
             End Set
         End Property
+        Public Sub BeginUpdate()
+            _form?.SuspendLayout()
+        End Sub
+        Public Sub EndUpdate()
+            _form?.ResumeLayout()
+        End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit

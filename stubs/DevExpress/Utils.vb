@@ -769,6 +769,10 @@ Namespace DevExpress.Utils.Menu
             Me.Caption = caption
             If click IsNot Nothing Then AddHandler Me.Click, click
         End Sub
+        Public Sub New(caption As String, click As EventHandler, image As Image)
+            Me.New(caption, click)
+            Me.Image = image
+        End Sub
         Public Property Caption As String
         Public Property Enabled As Boolean = True
         Public Property Visible As Boolean = True

@@ -14,6 +14,7 @@ Public Class FileImportTests
     <InlineData("MnuDebarredFileImport", "FrmDalvezoImpDebarred")>
     <InlineData("mnuLdClientImport", "frmLDClientImport")>
     <InlineData("mnuFATCAdetailsExp", "frmFatcaDetailsExport")>
+    <InlineData("mnuImpDalvezoXml", "FrmDalvezoImporting")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim shown As List(Of String) = Nothing
         Dim opened = OpenFromMenu(item, screen, shown)
