@@ -4,28 +4,6 @@ Imports LdSchil
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnudpclientimport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnudpclientimport.ItemClick
-        Dim lcMenuName As String = "DPCLIENTIMPORT"
-        Dim lcSpecname As String = ""
-
-        If Not Checkrole(lcMenuName, lcSpecname) Then
-            Exit Sub
-        End If
-        frmDPClientImport.MdiParent = Me
-        frmDPClientImport.Show()
-        mnudpclientimport.Enabled = False
-    End Sub
-
-    Private Sub mnuFATCAdetailsExp_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFATCAdetailsExp.ItemClick
-        Dim lcMenuName As String = "FATCAEXPORT"
-        Dim lcSpecname As String = ""
-
-        If Not Checkrole(lcMenuName, lcSpecname) Then
-            Exit Sub
-        End If
-        frmFatcaDetailsExport.MdiParent = Me
-        frmFatcaDetailsExport.Show()
-        mnuFATCAdetailsExp.Enabled = False
     End Sub
 
     Private Sub mnuEmailReport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEmailReport.ItemClick
@@ -45,19 +23,6 @@ Partial Public Class frmMenu
         mnuDalvezoBulkImp.Enabled = False
     End Sub
 
-    Private Sub mnuExpUtiNorkom_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuExpUtiNorkom.ItemClick
-        Dim lcMenuName As String = "EXPUTIFILES"
-        Dim lcSpecname As String = ""
-
-        If Not Checkrole(lcMenuName, lcSpecname) Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        frmutiExportNorkom.MdiParent = Me
-        frmutiExportNorkom.Show()
-        mnuExpUtiNorkom.Enabled = False
-    End Sub
-
     Private Sub mnuCDDDocMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDDDocMaster.ItemClick
         frmCDDDocMaster.MdiParent = Me
         frmCDDDocMaster.Show()
@@ -74,12 +39,6 @@ Partial Public Class frmMenu
         FrmFatcaModification.MdiParent = Me
         FrmFatcaModification.Show()
         mnuFATCAModification.Enabled = False
-    End Sub
-
-    Private Sub mnuImportKRADetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImportKRADetails.ItemClick
-        frmImportKRADetails.MdiParent = Me
-        frmImportKRADetails.Show()
-        mnuImportKRADetails.Enabled = False
     End Sub
 
     Private Sub mnuMailMergeMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuMailMergeMaster.ItemClick

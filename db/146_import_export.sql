@@ -1,0 +1,182 @@
+-- The import and export screens (group C-import-export).
+
+-- DP Client Import (frmDPClientImport): the depositories' back-office clients (dpcdsl/dpnsdl.tblclientmaster, db/125)
+-- that the client tables don't hold yet are listed; the ticked ones ('~'-separated BO ids) become clients of this
+-- program, account type 2 (CDSL) or 4 (NSDL), as the KRA details read them, under their BO id as client code.
+INSERT INTO dpcdsl.tblclientmaster (nfirmnumber, cclientboid, cclientname) VALUES
+(1, '1234567800001461', 'meera iyer'), (1, '1234567800001462', 'rohit sen');
+INSERT INTO dpnsdl.tblclientmaster (nfirmnumber, cclientboid, cclientname) VALUES (1, '10001463', 'Sunil Rao');
+ALTER TABLE zensatro.tblnsdlcldetails ADD COLUMN IF NOT EXISTS cclientboid varchar(4000);
+
+CREATE PROCEDURE zensatro.sp_dpclientimport(OUT oresult varchar, icclientlist varchar, icoption varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  r record;
+  n numeric;
+  k integer := 0;
+BEGIN
+  FOR r IN EXECUTE format('SELECT DISTINCT trim(cclientboid) AS boid, upper(cclientname) AS cname FROM %I.tblclientmaster
+      WHERE trim(cclientboid) = ANY (string_to_array($1, ''~''))', CASE WHEN icoption = 'NSDL' THEN 'dpnsdl' ELSE 'dpcdsl' END)
+      USING icclientlist LOOP
+    SELECT coalesce(max(ncommonclientnumber), 0) + 1 INTO n FROM zensatro.tblclmast;
+    INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype)
+      VALUES (n, r.boid, r.cname, current_date, CASE WHEN icoption = 'NSDL' THEN 4 ELSE 2 END);
+    INSERT INTO zensatro.tblcldetails (ncommonclientnumber) VALUES (n);
+    IF icoption = 'NSDL' THEN
+      INSERT INTO zensatro.tblnsdlcldetails (ncommonclientnumber, cbranchcode, cclientboid) VALUES (n, 'HO', r.boid);
+    ELSE
+      INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber, cbranchcode, cclientboid) VALUES (n, 'HO', r.boid);
+    END IF;
+    k := k + 1;
+  END LOOP;
+  oresult := '99' || k || ' Client(s) Imported';
+END $$;
+
+CREATE PROCEDURE zensatro.sp_nsdlclientimport(OUT oresult varchar, icclientlist varchar, icoption varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+BEGIN
+  CALL zensatro.sp_dpclientimport(oresult, icclientlist, 'NSDL');
+END $$;
+
+-- LD Client Import (frmLDClientImport): the L&D back office's clients of a firm (ldfibs, with their UCC details and
+-- bank) that the firm's client details don't hold are listed; a file of client codes ticks those it names, and Save
+-- makes the ticked ones clients of the main firm (or of the multi-firm chosen), each with its line of the import log.
+INSERT INTO zensatro.ldfibs (firmnumber, code, oowncode, fibsacct, fibstype, cbranchcode) VALUES
+('1', 'LC1461', 'LC1461', 'LATA CHAWLA', 'Client', 'HO'), ('1', 'LC1462', 'LC1462', 'MANOJ PILLAI', 'Client', 'HO'),
+('1', 'LC1463', 'LC1463', 'NEHA BOSE', 'Client', 'HO');
+INSERT INTO ldbo.tblclientuccdetail (cfirmnumber, cinternalcode, cclientcode) VALUES
+('1', 'LC1461', 'LC1461'), ('1', 'LC1462', 'LC1462'), ('1', 'LC1463', 'LC1463');
+INSERT INTO ldbo.accountbank (firmnumber, code, oowncode) VALUES
+('1', 'LC1461', 'LC1461'), ('1', 'LC1462', 'LC1462'), ('1', 'LC1463', 'LC1463');
+CREATE TABLE zensatro.tbltempbulkimport (cclientcode varchar(20), cfirmnumber varchar(10), cvalue1 varchar(100),
+    cvalue2 varchar(4000));
+
+CREATE PROCEDURE zensatro.sp_ldclientimport(OUT oresult varchar, icclientlist varchar, icmainfirm varchar,
+    icimportinmf varchar, icmultifirm varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcfirm varchar := CASE WHEN icimportinmf = 'Y' THEN icmultifirm ELSE icmainfirm END;
+  lccode varchar;
+  r record;
+  n numeric;
+BEGIN
+  DELETE FROM zensatro.tbltempbulkimport;
+  FOREACH lccode IN ARRAY string_to_array(icclientlist, '~') LOOP
+    SELECT * INTO r FROM zensatro.ldfibs WHERE firmnumber = icmainfirm AND trim(oowncode) = lccode;
+    IF NOT FOUND THEN
+      INSERT INTO zensatro.tbltempbulkimport VALUES (lccode, lcfirm, 'Rejected', 'Client not found in the back office');
+    ELSIF EXISTS (SELECT 1 FROM zensatro.tblldcldetails WHERE cfirmnumber = lcfirm AND cowncode = lccode) THEN
+      INSERT INTO zensatro.tbltempbulkimport VALUES (lccode, lcfirm, 'Rejected', 'Client already present');
+    ELSE
+      SELECT coalesce(max(ncommonclientnumber), 0) + 1 INTO n FROM zensatro.tblclmast;
+      INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype)
+        VALUES (n, lccode, r.fibsacct, current_date, 1);
+      INSERT INTO zensatro.tblcldetails (ncommonclientnumber) VALUES (n);
+      INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cfirmnumber, cbranchcode, cowncode)
+        VALUES (n, lcfirm, r.cbranchcode, lccode);
+      INSERT INTO zensatro.tbltempbulkimport VALUES (lccode, lcfirm, 'Imported', '');
+    END IF;
+  END LOOP;
+  oresult := '99';
+END $$;
+
+-- Import CKYC Data (frmImportCkycData): the CSV file the screen sent by FTP into the import folder (utl_file_dir) names
+-- each client by the record id chosen (B: back-office code, T: terminal id, F: form code, the client code) with its
+-- CKYC number, after a header line (the sample file the screen asks for); the number is kept for the holder chosen
+-- in the client's KRA details. Each line's outcome goes to the import log; the answer gives the total and the count
+-- kept after the message, '$'-separated.
+ALTER TABLE zensatro.tblccmkracldetails ADD COLUMN IF NOT EXISTS cckycno varchar(4000);
+CREATE TABLE zensatro.tbltemprgrimpdata (cstatus varchar(100), cdata1 varchar(4000), cdata2 varchar(4000),
+    cdata3 varchar(4000), cdata4 varchar(4000));
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
+(1464, 'CK1464', 'PRIYA NAIR', current_date, 1), (1465, 'CK1465', 'ARUN DAS', current_date, 1);
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode, cterminalid) VALUES
+(1464, 'HO', '1', 'BO1464', 'T1464'), (1465, 'HO', '1', 'BO1465', 'T1465');
+INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, centitycode) VALUES (1464, 1, 'CVLKRA');
+
+CREATE PROCEDURE zensatro.sp_bulkckycimport(OUT oresult varchar, icimportfile varchar, inholder numeric,
+    icrecordid varchar, icsamplefile varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcfield varchar := CASE icrecordid WHEN 'T' THEN 'Terminal ID' WHEN 'F' THEN 'Form Code' ELSE 'Back Office Code' END;
+  r text[];
+  n numeric;
+  lnline integer := 0;
+  lntotal integer := 0;
+  lnkept integer := 0;
+BEGIN
+  IF icsamplefile = 'Y' THEN
+    oresult := '99' || lcfield || ',CKYC Number';
+    RETURN;
+  END IF;
+  DELETE FROM zensatro.tbltemprgrimpdata;
+  FOR r IN SELECT * FROM zensatro.read_import_file((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), icimportfile) LOOP
+    lnline := lnline + 1;
+    CONTINUE WHEN lnline = 1;
+    lntotal := lntotal + 1;
+    n := NULL;
+    IF icrecordid = 'F' THEN
+      SELECT ncommonclientnumber INTO n FROM zensatro.tblclmast WHERE cclientcode = btrim(r[1]);
+    ELSE
+      SELECT ncommonclientnumber INTO n FROM zensatro.tblldcldetails
+      WHERE btrim(r[1]) = CASE WHEN icrecordid = 'T' THEN cterminalid ELSE cowncode END;
+    END IF;
+    IF n IS NULL OR coalesce(btrim(r[2]), '') = '' THEN
+      INSERT INTO zensatro.tbltemprgrimpdata (cstatus, cdata1, cdata2)
+        VALUES ('Failure', btrim(r[1]), CASE WHEN n IS NULL THEN 'Client not found' ELSE 'CKYC Number is blank' END);
+      CONTINUE;
+    END IF;
+    UPDATE zensatro.tblccmkracldetails SET cckycno = btrim(r[2]) WHERE ncommonclientnumber = n AND nholder = inholder;
+    IF NOT FOUND THEN
+      INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, cckycno) VALUES (n, inholder, btrim(r[2]));
+    END IF;
+    INSERT INTO zensatro.tbltemprgrimpdata (cstatus, cdata1, cdata2) VALUES ('Success', btrim(r[1]), 'CKYC Number updated');
+    lnkept := lnkept + 1;
+  END LOOP;
+  oresult := '99CKYC Data Imported$' || lntotal || '$' || lnkept;
+END $$;
+
+-- Import UN sanctioned list (FrmDalvezoImpDebarred): the UN Security Council's consolidated list (an XML file of
+-- CONSOLIDATED_LIST/INDIVIDUALS/INDIVIDUAL entries, each with its DATAID and FIRST_NAME .. FOURTH_NAME) that the screen
+-- sent by FTP into the import folder; SP_READXML lists the firm's clients whose name is a listed name (a 100% match)
+-- with their details, and logs the file read.
+CREATE TABLE zensatro.tbltempccmimpdebarred (dataid varchar(20), clientname varchar(4000), clientcode varchar(20),
+    branchcode varchar(20), firmnumber varchar(10), pannumber varchar(20), passportnumber varchar(40), address1 varchar(4000),
+    address2 varchar(4000), address3 varchar(4000), city varchar(100), state varchar(100), country varchar(100),
+    pin varchar(20), primaryemail varchar(200), secondaryemail varchar(200), mobileno varchar(40), dob date,
+    stdisdcode varchar(20), tel1 varchar(40), tel2 varchar(40), tel3 varchar(40), fax varchar(40), activationdate date,
+    activationstatus varchar(20), modifieddt timestamp);
+CREATE TABLE zensatro.tblccmdbudet (user_name varchar(100), file_name varchar(400), dt_consolited varchar(40),
+    export_date timestamp);
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
+(1466, 'UN1466', 'RAVI KUMAR SHARMA', current_date, 1), (1467, 'UN1467', 'KIRAN MEHTA', current_date, 1);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber, cmobilenumber) VALUES
+(1466, 'ABCPS1466K', '9800001466'), (1467, 'ABCPM1467L', '9800001467');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES
+(1466, 'HO', '1', 'UN1466'), (1467, 'HO', '1', 'UN1467');
+CREATE SCHEMA pk_debarredxmlimport;
+GRANT USAGE ON SCHEMA pk_debarredxmlimport TO dba;
+CREATE PROCEDURE pk_debarredxmlimport.sp_readxml(OUT oresult varchar, icxmlfilename varchar, icxmldirectory varchar,
+    icfirmnumber varchar, icresponsefilename varchar, icusername varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  doc xml := replace(pg_read_file(rtrim((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), '/') || '/'
+      || icxmlfilename), U&'\FEFF', '')::xml;
+  lnlisted integer;
+BEGIN
+  DELETE FROM zensatro.tbltempccmimpdebarred;
+  SELECT count(*) INTO lnlisted FROM unnest(xpath('//INDIVIDUAL', doc));
+  INSERT INTO zensatro.tbltempccmimpdebarred (dataid, clientname, clientcode, branchcode, firmnumber, pannumber,
+      mobileno, modifieddt)
+  SELECT u.dataid, m.cclientname, m.cclientcode, l.cbranchcode, l.cfirmnumber, d.cpannumber, d.cmobilenumber, now()
+  FROM (SELECT (xpath('/*/DATAID/text()', i))[1]::text AS dataid,
+               upper(concat_ws(' ', (xpath('/*/FIRST_NAME/text()', i))[1]::text, (xpath('/*/SECOND_NAME/text()', i))[1]::text,
+                   (xpath('/*/THIRD_NAME/text()', i))[1]::text, (xpath('/*/FOURTH_NAME/text()', i))[1]::text)) AS name
+        FROM unnest(xpath('//INDIVIDUAL', doc)) AS i) u
+  JOIN zensatro.tblclmast m ON upper(trim(m.cclientname)) = u.name
+  JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = m.ncommonclientnumber
+      AND (coalesce(icfirmnumber, '') = '' OR l.cfirmnumber = icfirmnumber)
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber;
+  INSERT INTO zensatro.tblccmdbudet VALUES (icusername, icxmlfilename, lnlisted::varchar, now());
+  oresult := '99' || lnlisted || ' listed individual(s) read';
+END $$;

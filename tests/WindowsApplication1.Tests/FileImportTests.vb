@@ -1,0 +1,178 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The import and export screens (group C-import-export) as frmMenu opens them for the seeded user after the HO login,
+' against the local database (db/start.sh, db/146_import_export.sql). Needs an X display.
+Public Class FileImportTests
+
+    <Theory>
+    <InlineData("mnuImportKRADetails", "frmImportKRADetails")>
+    <InlineData("mnuClientImportView", "frmClientViewImport")>
+    <InlineData("mnuimpckycdata", "frmImportCkycData")>
+    <InlineData("mnuExpUtiNorkom", "frmutiExportNorkom")>
+    <InlineData("mnudpclientimport", "frmDPClientImport")>
+    <InlineData("MnuDebarredFileImport", "FrmDalvezoImpDebarred")>
+    <InlineData("mnuLdClientImport", "frmLDClientImport")>
+    <InlineData("mnuFATCAdetailsExp", "frmFatcaDetailsExport")>
+    <InlineData("mnuImpDalvezoXml", "FrmDalvezoImporting")>
+    Public Sub MenuItemOpensItsScreen(item As String, screen As String)
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu(item, screen, shown)
+        Try
+            Assert.True(opened.Screen.Visible)
+            Assert.False(opened.Button.Enabled)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Opens the screen from its menu item as the user does; gives it with the messages it showed, none an error.</summary>
+    Private Shared Function OpenFromMenu(item As String, screenName As String, ByRef shown As List(Of String)) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(menu)
+        shown = OtherMastersTests.Doing(Sub() button.PerformClick())
+        Assert.DoesNotContain(shown, Function(text) text.Contains("rror"))
+        Return (menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed), button)
+    End Function
+
+    ''' <summary>
+    ''' DP Client Import lists the depository's back-office clients that the client tables don't hold; the ticked ones
+    ''' become clients (SP_DPClientImport) and are listed no more; Import with none ticked is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub DpClientImportMakesTheTickedBackOfficeClientsClients()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnudpclientimport", "frmDPClientImport", shown)
+        Dim screen = opened.Screen
+        Try
+            Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbDPOption").Text = "CDSL"
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientImport")
+            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client BO ID"))).ToList()
+            OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnrefresh").PerformClick())
+            Assert.Contains("1234567800001461", listed())
+            Assert.Contains("1234567800001462", listed())
+            shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnimport").PerformClick())
+            Assert.Equal({"Do You Want To Import", "No Records Selected"}, shown)
+            For Each boid In {"1234567800001461", "1234567800001462"}
+                grid.SetRowCellValue(listed().IndexOf(boid), "Select", 1)
+            Next
+            shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnimport").PerformClick())
+            Assert.Equal({"Do You Want To Import", "2 Client(s) Imported"}, shown)
+            Dim kept = OtherMastersTests.Rows("select m.cclientcode, m.cclientname, m.naccounttype, d.cclientboid from tblclmast m join tblcdslcldetails d on d.ncommonclientnumber = m.ncommonclientnumber where m.cclientcode like '12345678000014%' order by 1")
+            Assert.Equal({"1234567800001461:MEERA IYER:2:1234567800001461", "1234567800001462:ROHIT SEN:2:1234567800001462"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+            OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnrefresh").PerformClick())
+            Assert.DoesNotContain("1234567800001461", listed())
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' LD Client Import lists the firm's back-office clients that its client details don't hold; Import ticks the codes
+    ''' a file lists (one a line) and names those it doesn't find; Save makes the ticked ones the firm's clients
+    ''' (sp_LDClientImport), shows its log and lists them no more.
+    ''' </summary>
+    <Fact>
+    Public Sub LdClientImportMakesTheClientsAFileNamesClients()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuLdClientImport", "frmLDClientImport", shown)
+        Dim screen = opened.Screen
+        Dim list = IO.Path.GetTempFileName()
+        Try
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirmNumber").EditValue = "1"
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientList")
+            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client Code"))).ToList()
+            OtherMastersTests.Click(screen, "Refresh")
+            Assert.Contains("LC1461", listed())
+            Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkSelectAll").Checked = False
+            IO.File.WriteAllLines(list, {"LC1461", "LC1463", "ZZ1469"})
+            shown = OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Import").PerformClick(), file:=list)
+            Assert.Contains("Client code not found : ZZ1469, ", shown)
+            Dim ticked = Enumerable.Range(0, grid.RowCount).Where(Function(r) CInt(grid.GetRowCellValue(r, "NSEL")) = 1).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client Code"))).ToArray()
+            Assert.Equal({"LC1461", "LC1463"}, ticked)
+            shown = OtherMastersTests.Click(screen, "Save")
+            Assert.Equal({"Data Imported Successfully"}, shown)
+            Dim kept = OtherMastersTests.Rows("select m.cclientname, d.cfirmnumber, d.cowncode from tblclmast m join tblldcldetails d on d.ncommonclientnumber = m.ncommonclientnumber where d.cowncode like 'LC146%' order by 3")
+            Assert.Equal({"LATA CHAWLA:1:LC1461", "NEHA BOSE:1:LC1463"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+            Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grErrorList").DataSource, DataTable)
+            Assert.Equal({"LC1461:Imported", "LC1463:Imported"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("Client Code") & ":" & r("Status")).ToArray())
+            Assert.DoesNotContain("LC1461", listed())
+            Assert.Contains("LC1462", listed())
+        Finally
+            IO.File.Delete(list)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Import CKYC Data: File sends the CSV file (header, then back-office code and CKYC number a line) by FTP, Import
+    ''' keeps each known client's number for the holder chosen (SP_BULKCKYCIMPORT) and lists each line's outcome with
+    ''' the counts.
+    ''' </summary>
+    <Fact>
+    Public Sub CkycImportKeepsTheNumbersAFileGivesForTheHolder()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuimpckycdata", "frmImportCkycData", shown)
+        Dim screen = opened.Screen
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "ckyc1464.csv")
+        Try
+            Assert.Equal("CKYC Data", Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbOption").Text)
+            Assert.Equal("Back Office Code", Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbRecordIDField").Text)
+            Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbHolder").Text = "1"
+            IO.File.WriteAllLines(file, {"Back Office Code,CKYC Number", "BO1464,30012345678901", "BO1465,30012345678902", "BO1469,30012345678903"})
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdFile").PerformClick(), file:=file)
+                Assert.Contains("ckyc1464.csv", ftp.Received)
+            End Using
+            shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdImport").PerformClick())
+            Assert.Equal({"Do You Want To Import", "CKYC Data Imported"}, shown)
+            Assert.Equal("3", Field(Of DevExpress.XtraEditors.LabelControl)(screen, "lblTrecno").Text)
+            Assert.Equal("2", Field(Of DevExpress.XtraEditors.LabelControl)(screen, "lblTSRecno").Text)
+            Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grConMain").DataSource, DataTable)
+            Assert.Equal({"Success:BO1464", "Success:BO1465", "Failure:BO1469"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("Status") & ":" & r("Back Office Code")).ToArray())
+            Dim kept = OtherMastersTests.Rows("select ncommonclientnumber, nholder, cckycno from tblccmkracldetails where ncommonclientnumber in (1464, 1465) order by 1")
+            Assert.Equal({"1464:1:30012345678901", "1465:1:30012345678902"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+        Finally
+            IO.File.Delete(file)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Import UN sanctioned list: the file picked (the UN consolidated list's XML) goes by FTP, Import reads it
+    ''' (PK_DebarredXmlImport.SP_ReadXML) and lists the firm's clients whose name it lists; the Details tab logs the file.
+    ''' </summary>
+    <Fact>
+    Public Sub DebarredImportListsTheClientsTheSanctionsListNames()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("MnuDebarredFileImport", "FrmDalvezoImpDebarred", shown)
+        Dim screen = opened.Screen
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "unlist1466.xml")
+        Try
+            IO.File.WriteAllText(file, "<CONSOLIDATED_LIST><INDIVIDUALS>" &
+                "<INDIVIDUAL><DATAID>6908001</DATAID><FIRST_NAME>RAVI</FIRST_NAME><SECOND_NAME>KUMAR</SECOND_NAME><THIRD_NAME>SHARMA</THIRD_NAME></INDIVIDUAL>" &
+                "<INDIVIDUAL><DATAID>6908002</DATAID><FIRST_NAME>JOHN</FIRST_NAME><SECOND_NAME>DOE</SECOND_NAME></INDIVIDUAL>" &
+                "</INDIVIDUALS></CONSOLIDATED_LIST>")
+            Dim pick = Field(Of DevExpress.XtraEditors.ButtonEdit)(screen, "butedit_ImportFile")
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                OtherMastersTests.Doing(Sub() pick.PerformClick(pick.Properties.Buttons(0)), file:=file)
+                Assert.Equal(file, pick.Text)
+                shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "but_Import").PerformClick())
+                Assert.Contains("unlist1466.xml", ftp.Received)
+            End Using
+            Assert.Equal({"2 listed individual(s) read"}, shown)
+            Dim found = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "GrConDalvezoImport").DataSource, DataTable)
+            Assert.Equal({"6908001:UN1466:RAVI KUMAR SHARMA:ABCPS1466K"}, found.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r("DATAID"), r("Client Code"), r("Client Name"), r("Pan Number"))).ToArray())
+            Dim log = OtherMastersTests.Rows("select user_name, dt_consolited from tblccmdbudet where file_name = 'unlist1466.xml'")
+            Assert.Equal({"CCMADMIN:2"}, log.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+        Finally
+            IO.File.Delete(file)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    Private Shared Function Field(Of T)(screen As Form, name As String) As T
+        Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
+    End Function
+
+End Class
