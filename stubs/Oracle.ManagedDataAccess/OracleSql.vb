@@ -57,9 +57,8 @@ Namespace Oracle.ManagedDataAccess.Client
         ''' <summary>A subquery right after FROM or JOIN, and what may follow one that has no name.</summary>
         Private ReadOnly SubqueryStart As New Regex("\b(FROM|JOIN)\s*\(\s*SELECT\b", RegexOptions.IgnoreCase)
         Private ReadOnly AfterUnnamed As New Regex("^\s*($|[),;]|(WHERE|GROUP|ORDER|HAVING|UNION|INTERSECT|MINUS|EXCEPT|CONNECT|START|JOIN|LEFT|RIGHT|INNER|CROSS|FULL|ON|FOR)\b)", RegexOptions.IgnoreCase)
-        ''' <summary>A literal given as DECODE's default (its last argument), as NVL's fallback or selected as a column ('' AS name): an
-        ''' <summary>A literal given as DECODE's default (its last argument), selected as a column ('' AS name) or read
-        ''' as a date (TO_DATE('', format)): an empty one is NULL, as Oracle takes ''.</summary>
+        ''' <summary>A literal given as DECODE's default (its last argument), as NVL's fallback, selected as a column
+        ''' ('' AS name) or read as a date (TO_DATE('', format)): an empty one is NULL, as Oracle takes ''.</summary>
         Private ReadOnly EmptyValues As Regex() = {
             New Regex("(\b(?:DECODE|NVL)\s*\([^()]*(?:\([^()]*\)[^()]*)*,\s*)" & ChrW(1) & "(\d+)" & ChrW(2) & "(?=\s*\))", RegexOptions.IgnoreCase),
             New Regex("()" & ChrW(1) & "(\d+)" & ChrW(2) & "(?=\s+AS\b)", RegexOptions.IgnoreCase),
