@@ -1,6 +1,24 @@
 ' Stand-in for DevExpress.XtraCharts: a chart control whose first series' points are drawn as bars (across the
-' control when the diagram is rotated), with the diagram, axis, label and fill settings that the designers set.
+' control when the diagram is rotated), with the diagram, axis, label, fill, title and 3D view settings that the designers set.
 Namespace DevExpress.XtraCharts
+    Public Enum ViewType
+        Bar
+        StackedBar
+        StackedBar3D
+    End Enum
+
+    Public Enum Bar3DModel
+        Box
+        Cylinder
+        Cone
+        Pyramid
+    End Enum
+
+    Public Enum PaneLayoutDirection
+        Vertical
+        Horizontal
+    End Enum
+
     Public Enum FillMode
         [Empty]
         Solid
@@ -21,11 +39,6 @@ Namespace DevExpress.XtraCharts
         Straight
         Ragged
         Waved
-    End Enum
-
-    Public Enum PaneLayoutDirection
-        Vertical
-        Horizontal
     End Enum
 
     Public Enum PaletteScaleMode
@@ -69,6 +82,7 @@ Namespace DevExpress.XtraCharts
 
     Public Class AxisLabel
         Public Property DXFont As Global.DevExpress.Drawing.DXFont
+        Public Property Font As Font
         Public Property TextColor As Color
     End Class
 
@@ -95,7 +109,7 @@ Namespace DevExpress.XtraCharts
         Public ReadOnly Property QualitativeScaleOptions As New ScaleOptions
         Public ReadOnly Property Title As New AxisLabel
         Public ReadOnly Property Tickmarks As New Tickmarks
-        Public Property MinorCount As Integer
+        Public Property MinorCount As Integer = 2
         Public Property Thickness As Integer = 1
         Public ReadOnly Property Label As New AxisLabel
         Public Property Reverse As Boolean
@@ -134,12 +148,29 @@ Namespace DevExpress.XtraCharts
         Public ReadOnly Property AxisY As New Axis
         Public ReadOnly Property DefaultPane As New XYDiagramPane
         Public Property Rotated As Boolean
+        Public Property PaneLayoutDirection As PaneLayoutDirection
+            Get
+                Return PaneLayout.Direction
+            End Get
+            Set(value As PaneLayoutDirection)
+                PaneLayout.Direction = value
+            End Set
+        End Property
+    End Class
+
+    Public Class XYDiagram3D
+        Inherits Diagram
+        Public Property RotationMatrixSerializable As String
+        Public Property RuntimeRotation As Boolean
+        Public Property RuntimeScrolling As Boolean
+        Public Property RuntimeZooming As Boolean
     End Class
 
     Public Class SeriesLabelBase
         Inherits ChartElement
         Public ReadOnly Property Border As New BorderSettings
         Public Property DXFont As Global.DevExpress.Drawing.DXFont
+        Public Property Font As Font
         Public ReadOnly Property FillStyle As New FillStyle
         Public Property LineVisibility As Global.DevExpress.Utils.DefaultBoolean
         Public Property ShowForZeroValues As Boolean
@@ -162,11 +193,24 @@ Namespace DevExpress.XtraCharts
         Public Property Transparency As Byte
     End Class
 
+    Public Class StackedBar3DSeriesView
+        Inherits SeriesViewBase
+        Public Property BarDepthAuto As Boolean = True
+        Public Property BarDepth As Double
+        Public Property BarWidth As Double = 0.6
+        Public Property Transparency As Byte
+        Public Property Model As Bar3DModel
+        Public Property ShowFacet As Boolean = True
+    End Class
+
     ''' <summary>A point of a series: its argument (the bar's caption) and its values (the first is the bar's length).</summary>
     Public Class SeriesPoint
         Public Sub New(argument As Object, values As Object())
+            Me.New(argument, values.Select(Function(v) Convert.ToDouble(v)).ToArray())
+        End Sub
+        Public Sub New(argument As Object, values As Double())
             Me.Argument = Convert.ToString(argument)
-            Me.Values = values.Select(Function(v) Convert.ToDouble(v)).ToArray()
+            Me.Values = values
         End Sub
         Public Property Argument As String
         Public Property Values As Double()
@@ -179,6 +223,13 @@ Namespace DevExpress.XtraCharts
         Public ReadOnly Property Points As New SeriesPointCollection
         Public Property SeriesID As Integer
         Public Property View As SeriesViewBase
+        Public Property SeriesColorizer As Object
+        Public Sub New()
+        End Sub
+        Public Sub New(name As String, viewType As ViewType)
+            Me.Name = name
+            If viewType = ViewType.StackedBar3D Then View = New StackedBar3DSeriesView()
+        End Sub
     End Class
 
     Public Class SeriesPointCollection
@@ -187,6 +238,7 @@ Namespace DevExpress.XtraCharts
 
     Public Class SeriesTemplate
         Public Property Label As SeriesLabelBase
+        Public Property View As SeriesViewBase
     End Class
 
     Public Class PaletteEntry
@@ -211,9 +263,18 @@ Namespace DevExpress.XtraCharts
         Public Property DXFont As Global.DevExpress.Drawing.DXFont
     End Class
 
+    Public Class ChartTitle
+        Public Property Text As String = ""
+    End Class
+
+    Public Class CrosshairOptions
+        Public Property ShowValueLabels As Boolean
+    End Class
+
     Public Class Legend
         Public Property LegendID As Integer
         Public Property Name As String
+        Public Property Visible As Boolean = True
         Public Property Visibility As Global.DevExpress.Utils.DefaultBoolean
     End Class
 
@@ -232,7 +293,13 @@ Namespace DevExpress.XtraCharts
         Public ReadOnly Property PaletteRepository As New Dictionary(Of String, Palette)
         Public ReadOnly Property Series As New List(Of Series)
         Public ReadOnly Property SeriesTemplate As New SeriesTemplate
-        Public WriteOnly Property SeriesSerializable As Series()
+        Public ReadOnly Property Titles As New List(Of ChartTitle)
+        Public ReadOnly Property CrosshairOptions As New CrosshairOptions
+        Public Property ToolTipEnabled As Global.DevExpress.Utils.DefaultBoolean
+        Public Property SeriesSerializable As Series()
+            Get
+                Return Series.ToArray()
+            End Get
             Set(value As Series())
                 Series.Clear()
                 Series.AddRange(value)
