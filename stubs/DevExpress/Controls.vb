@@ -261,6 +261,33 @@ Namespace DevExpress.XtraEditors
         Public Property ToolTipController As ToolTipController
         Public Property ToolTipTitle As String
         Public Property ToolTip As String
+        Private _imageIndex As Integer = -1
+
+        ''' <summary>The picture of the image list that the button shows: one that the list doesn't hold (a form whose
+        ''' pictures are missing) shows none, as a button does; Mono's button would throw as it paints.</summary>
+        Public Shadows Property ImageIndex As Integer
+            Get
+                Return _imageIndex
+            End Get
+            Set(value As Integer)
+                _imageIndex = value
+                ShowImageIndex()
+            End Set
+        End Property
+
+        Public Shadows Property ImageList As ImageList
+            Get
+                Return MyBase.ImageList
+            End Get
+            Set(value As ImageList)
+                MyBase.ImageList = value
+                ShowImageIndex()
+            End Set
+        End Property
+
+        Private Sub ShowImageIndex()
+            If MyBase.ImageList IsNot Nothing AndAlso _imageIndex >= 0 AndAlso _imageIndex < MyBase.ImageList.Images.Count Then MyBase.ImageIndex = _imageIndex
+        End Sub
 
         Public Sub New()
             AddHandler Appearance.Changed, Sub()
