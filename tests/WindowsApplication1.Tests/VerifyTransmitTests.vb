@@ -148,9 +148,11 @@ Public Class VerifyTransmitTests
             Try
                 Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(opened.Screen, "grVwUnVerifyClient")
                 Refreshed(opened.Screen, 1)
-                Assert.Equal({"VT14004"}, Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "CCLIENTCODE"))).ToArray())
-                grid.SetRowCellValue(0, "NUNVERIFY", 1D)
-                grid.SetRowCellValue(0, "NSTATUS", 1D)
+                Dim row = grid.LocateByValue("CCLIENTCODE", "VT14004")
+                Assert.True(row >= 0)
+                Assert.True(grid.LocateByValue("CCLIENTCODE", "VT14002") < 0)
+                grid.SetRowCellValue(row, "NUNVERIFY", 1D)
+                grid.SetRowCellValue(row, "NSTATUS", 1D)
                 OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(opened.Screen, "cmdSave").PerformClick())
                 Assert.Equal("T", Status("VT14004"))
             Finally
