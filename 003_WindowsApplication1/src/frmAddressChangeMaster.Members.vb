@@ -112,6 +112,11 @@ Partial Public Class frmAddressChangeMaster
         clsmnu.LD_EnableDisableToolBar(brMainMenu, "Edit")
     End Sub
 
+    ' Cancel (cmdCancel_Click) ends a change, as Escape does.
+    Private Sub CancelChange() Handles Me.cmdCancel_Click
+        GarvivelCancel()
+    End Sub
+
     ' Exit closes the screen and gives its menu item back.
     Private Sub CloseScreen() Handles Me.cmdexit_Click
         Menu.Enabled = True
@@ -230,7 +235,7 @@ Friend Class AddressChangeSettings
     Friend Function getDuplicateEmailMobile(ByVal pcFormId As String, ByVal pnOption As Integer, ByVal pcKind As String, ByVal pcValue As String,
                                             ByVal pcPan As String, ByVal pcClientCode As String, ByVal pnFormId As Integer, ByVal pcFamily As String, ByVal pcCompCode As String) As String
         Return "select m.cclientcode Clientcode from zensatro.tblclmast m join zensatro.tblcldetails d on d.ncommonclientnumber = m.ncommonclientnumber" &
-            " where d." & If(pcKind = "Email", "cemailid", "cmobilenumber") & " = '" & pcValue.Replace("'", "''") & "' and '" & pcValue.Replace("'", "''") & "' <> ''" &
+            " where d." & If(pcKind = "Email", "cemailid", "cmobilenumber") & " = '" & pcValue.Replace("'", "''") & "'" & If(pcValue = "", " and 1 = 0", "") &
             If(pcFamily = "", " and m.cclientcode <> '" & pcClientCode.Replace("'", "''") & "'", "")
     End Function
 
