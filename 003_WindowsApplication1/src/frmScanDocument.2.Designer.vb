@@ -455,4 +455,35 @@ Partial Class frmScanDocument
         Me.PerformLayout()
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents StyleController1 As DevExpress.XtraEditors.StyleController
+    Friend WithEvents ImageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents btnExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnRefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grConClient As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grViewClient As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnStartScan As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnSelectScanner As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents AxImgMain As AxImgeditLibCtl.AxImgEdit
+    Friend WithEvents AxImgThumbnail1 As AxThumbnailLibCtl.AxImgThumbnail
+    Friend WithEvents AxImgScan As AxScanLibCtl.AxImgScan
+    Friend WithEvents lblscanoptions As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnlscanoptions As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents repCheckSelection As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents btnRotateleft As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnRotateRight As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnCont As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnEdit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btndelete As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblactype As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents leActype As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents btnReset As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAttach As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnBrowse As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
 End Class

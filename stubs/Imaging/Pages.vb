@@ -25,20 +25,23 @@ Friend Module Pages
     ''' <summary>Writes the pages as one file: several pages only go into a TIFF, other types take the first.</summary>
     Sub Write(pages As List(Of Bitmap), file As String, Optional format As ImageFormat = Nothing)
         If format Is Nothing Then format = FormatOf(file)
-        If pages.Count = 1 OrElse Not format.Equals(ImageFormat.Tiff) Then
-            pages(0).Save(file, format)
-            Return
-        End If
-        Dim tiff = ImageCodecInfo.GetImageEncoders().First(Function(c) c.FormatID = ImageFormat.Tiff.Guid)
-        Dim p As New EncoderParameters(1)
-        p.Param(0) = New EncoderParameter(Encoder.SaveFlag, CLng(EncoderValue.MultiFrame))
-        pages(0).Save(file, tiff, p)
-        p.Param(0) = New EncoderParameter(Encoder.SaveFlag, CLng(EncoderValue.FrameDimensionPage))
-        For i = 1 To pages.Count - 1
-            pages(0).SaveAdd(pages(i), p)
-        Next
-        p.Param(0) = New EncoderParameter(Encoder.SaveFlag, CLng(EncoderValue.Flush))
-        pages(0).SaveAdd(p)
+        ' Through a FileStream, which takes the file's name as the program gives it.
+        Using s As New FileStream(file, FileMode.Create)
+            If pages.Count = 1 OrElse Not format.Equals(ImageFormat.Tiff) Then
+                pages(0).Save(s, format)
+                Return
+            End If
+            Dim tiff = ImageCodecInfo.GetImageEncoders().First(Function(c) c.FormatID = ImageFormat.Tiff.Guid)
+            Dim p As New EncoderParameters(1)
+            p.Param(0) = New EncoderParameter(Encoder.SaveFlag, CLng(EncoderValue.MultiFrame))
+            pages(0).Save(s, tiff, p)
+            p.Param(0) = New EncoderParameter(Encoder.SaveFlag, CLng(EncoderValue.FrameDimensionPage))
+            For i = 1 To pages.Count - 1
+                pages(0).SaveAdd(pages(i), p)
+            Next
+            p.Param(0) = New EncoderParameter(Encoder.SaveFlag, CLng(EncoderValue.Flush))
+            pages(0).SaveAdd(p)
+        End Using
     End Sub
 
     Function FormatOf(file As String) As ImageFormat

@@ -47,8 +47,8 @@ Namespace WIA
 
         Public Sub SaveFile(Filename As String)
             If IO.File.Exists(Filename) Then Throw New IO.IOException("The file exists: " & Filename)
-            Using s As New IO.MemoryStream(mData), img = Image.FromStream(s)
-                img.Save(Filename, If(mFormat = WIA.FormatID.wiaFormatTIFF, ImageFormat.Tiff, ImageFormat.Bmp))
+            Using s As New IO.MemoryStream(mData), img = Image.FromStream(s), target As New IO.FileStream(Filename, IO.FileMode.CreateNew)
+                img.Save(target, If(mFormat = WIA.FormatID.wiaFormatTIFF, ImageFormat.Tiff, ImageFormat.Bmp))
             End Using
         End Sub
     End Class

@@ -60,4 +60,116 @@ Public Class ScanTests
         End Try
     End Sub
 
+    ''' <summary>Asserts that the action showed no message, naming those it showed.</summary>
+    Private Shared Sub Quiet(shown As List(Of String))
+        Assert.True(shown.Count = 0, String.Join(" | ", shown))
+    End Sub
+
+    ''' <summary>Runs the action answering Yes to each message box (closing one that asks nothing) and picking the file
+    ''' in a file window it opens (typed into its name box, then Open); gives the messages' texts.</summary>
+    Private Shared Function Picking(file As String, action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not LoginTests.StoppingThumbnails(x)).ToList()
+                                   Dim all = Controls(f).ToList()
+                                   Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                   If name IsNot Nothing Then
+                                       name.Text = file
+                                       Dim open = all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open")
+                                       f.BeginInvoke(New MethodInvoker(AddressOf open.PerformClick))
+                                       Continue For
+                                   End If
+                                   shown.Add(CStr(f.GetType().GetField("msgbox_text", Any)?.GetValue(f)))
+                                   Dim yes = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                   If yes IsNot Nothing Then yes.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    Private Shared Iterator Function Controls(c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each x In Controls(child)
+                Yield x
+            Next
+        Next
+    End Function
+
+    Private Shared Function Global_(name As String) As Object
+        Return Program.GetType("WindowsApplication1.generalmodule").GetField(name).GetValue(Nothing)
+    End Function
+
+    ''' <summary>A small picture file, as a scanner would give a page, in a folder of its own.</summary>
+    Private Shared Function Picture(name As String) As String
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "h31d-scan-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim file = IO.Path.Combine(folder, name)
+        Using b As New Drawing.Bitmap(60, 40), g = Drawing.Graphics.FromImage(b)
+            g.Clear(Drawing.Color.White)
+            g.DrawLine(Drawing.Pens.Black, 5, 30, 55, 10)
+            b.Save(file, If(name.EndsWith(".jpg"), Drawing.Imaging.ImageFormat.Jpeg, Drawing.Imaging.ImageFormat.Png))
+        End Using
+        Return file
+    End Function
+
+    ''' <summary>Scan document: the account type lists its clients, a ticked client's page is scanned (the picture picked
+    ''' in the scanner's window) and saved: zipped, sent by FTP and kept by SP_SCANDOCUMENT (db/143); listed again, the
+    ''' client is ticked as scanned and a click on its code brings its page back from the database (under Mono its
+    ''' thumbnails stay empty: the screen looks for "*.TIF", which finds no ".tif" file by that case).</summary>
+    <Fact>
+    Public Sub ScanDocumentScansSavesAndReadsBackAClientsPage()
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuScandoc", Any).GetValue(menu)
+        Dim page = Picture("page.png")
+        Dim docs = CStr(Global_("gcLocalOutPutFolder")) & "\DOCUMENT"
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Try
+                IO.Directory.CreateDirectory(docs)
+                LoginTests.Answering(Sub() button.PerformClick())
+                Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmScanDocument")
+                Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Dim refresh = Sub()
+                                  Field(f, "leActype").EditValue = 1
+                                  f.GetType().GetMethod("leActype_Validating", Any).Invoke(f, {Nothing, New System.ComponentModel.CancelEventArgs()})
+                                  Quiet(Picking(Nothing, Sub() CType(Field(f, "btnRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+                                  grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
+                              End Sub
+                refresh()
+                Assert.True(grid.FocusedRowHandle >= 0)
+                Assert.Equal(0, CInt(grid.GetRowCellValue(grid.FocusedRowHandle, "SCAN")))
+                grid.SetRowCellValue(grid.FocusedRowHandle, "SCAN", 1)
+                Quiet(Picking(page, Sub() CType(Field(f, "btnStartScan"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+                Dim shown As Object = Field(f, "AxImgMain")
+                Assert.Equal(1, CInt(CallByName(shown, "PageCount", CallType.Get)))
+                Quiet(Picking(Nothing, Sub() f.GetType().GetMethod("btnSave_Click", Any).Invoke(f, {Nothing, EventArgs.Empty})))
+                Assert.Contains("SCAN01.zip", ftp.Received)
+
+                ' Listed again, the client is ticked; its page comes back from the database, not from the local file.
+                IO.File.Delete(docs & "\SCAN01.tif")
+                refresh()
+                Assert.True(CInt(grid.GetRowCellValue(grid.FocusedRowHandle, "SCAN")) = 1, "ticked as scanned")
+                grid.FocusedColumn = grid.Columns("CCLIENTCODE")
+                Quiet(Picking(Nothing, Sub() f.GetType().GetMethod("grViewClient_Click", Any).Invoke(f, {grid, EventArgs.Empty})))
+                Using back = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(docs & "\SCAN01.tif")))
+                    Assert.Equal(New Drawing.Size(60, 40), back.Size)
+                End Using
+            Finally
+                ReportsTests.Execute("DELETE FROM zensatro.tblcmcldocimages WHERE ncommonclientnumber = 14301")
+                For Each x In menu.MdiChildren
+                    x.Dispose()
+                Next
+                button.Enabled = True
+                IO.Directory.Delete(IO.Path.GetDirectoryName(page), True)
+            End Try
+        End Using
+    End Sub
+
 End Class

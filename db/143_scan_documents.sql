@@ -1,0 +1,80 @@
+-- Scanned documents and signatures (client screen group A2-verify-transmit, its scanning half): scan document,
+-- signature scanning, scan and import signature and the upload of documents. The screens send each file by FTP into
+-- the import folder (utl_file_dir of v$parameter) and the procedures below keep it in the database, where the screens
+-- read it back. Client SCAN01 (common client number 14301, an L&D account, type 1) has no document or signature yet.
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS cldsignscanned varchar(1),
+    ADD COLUMN IF NOT EXISTS ccdslsignscanned varchar(1), ADD COLUMN IF NOT EXISTS cnsdlsignscanned varchar(1);
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype,
+    cclientstatus, cldsignscanned, ccdslsignscanned, cnsdlsignscanned) VALUES
+(14301, 'SCAN01', 'SUNIL KAMAT', current_date, 1, 'A', 'N', 'N', 'N');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber) VALUES (14301, 'HO', 'F01');
+INSERT INTO zensatro.tblldclchqprdet (ncommonclientnumber, cfirmnumber) VALUES (14301, 'F01');
+INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, centitycode) VALUES (14301, 1, 'I');
+
+-- A client's documents: the scanned pages (zipped) or an uploaded file, one row a document.
+ALTER TABLE zensatro.tblcmcldocimages ADD COLUMN IF NOT EXISTS cclientcode varchar(4000),
+    ADD COLUMN IF NOT EXISTS ntrannumber numeric, ADD COLUMN IF NOT EXISTS ndocumentid numeric,
+    ADD COLUMN IF NOT EXISTS cfilename varchar(4000), ADD COLUMN IF NOT EXISTS pscanneddocument bytea,
+    ADD COLUMN IF NOT EXISTS cpannumber varchar(4000);
+-- The CKYC document types the upload offers for a KRA category (B: for every category).
+CREATE TABLE IF NOT EXISTS zensatro.tblckycdocument (cdocid varchar(10), cdocdesc varchar(100), ckracategory varchar(1));
+INSERT INTO zensatro.tblckycdocument VALUES ('1', 'PAN CARD', 'B'), ('2', 'ADDRESS PROOF', 'I');
+
+-- The signatures, one image a client for each of L&D, CDSL and NSDL.
+CREATE TABLE IF NOT EXISTS zensatro.tblldclsignature (ncommonclientnumber numeric, pscannedimage bytea);
+CREATE TABLE IF NOT EXISTS zensatro.tblcdslclsignature (ncommonclientnumber numeric, ndpid numeric, pscannedimage bytea);
+CREATE TABLE IF NOT EXISTS zensatro.tblnsdlclsignature (ncommonclientnumber numeric, pscannedimage bytea);
+
+CREATE FUNCTION zensatro.import_file_bytes(icfilename varchar) RETURNS bytea LANGUAGE sql SECURITY DEFINER AS $$
+  SELECT pg_read_binary_file(rtrim((SELECT value FROM public.v$parameter WHERE name = 'utl_file_dir'), '/') || '/' || icfilename)
+$$;
+
+-- SP_SCANDOCUMENT: I keeps the file sent into the import folder as the client's document (the scan document screen's
+-- zip as document 1; the upload's file under its document id, export type and holder); U replaces it; D deletes the
+-- client's documents.
+CREATE PROCEDURE zensatro.sp_scandocument(OUT oresult varchar, IN iuact varchar, IN incommonclientnumber numeric,
+    IN icclientcode varchar, IN icdocfolder varchar, IN indocumentid varchar, IN icfilename varchar, IN icthedirectory varchar,
+    IN icdocftpserverflag varchar DEFAULT NULL, IN icexporttype varchar DEFAULT 'N', IN inholder numeric DEFAULT 1,
+    IN icpoapannumber varchar DEFAULT NULL)
+LANGUAGE plpgsql AS $$
+DECLARE lndoc numeric := coalesce(nullif(indocumentid, '')::numeric, 0);
+BEGIN
+  IF upper(iuact) = 'D' THEN
+    DELETE FROM zensatro.tblcmcldocimages WHERE ncommonclientnumber = incommonclientnumber;
+    oresult := '99Documents Deleted Successfully';
+    RETURN;
+  END IF;
+  DELETE FROM zensatro.tblcmcldocimages WHERE ncommonclientnumber = incommonclientnumber AND coalesce(ndocumentid, 0) = lndoc
+    AND coalesce(nholder, 1) = inholder;
+  INSERT INTO zensatro.tblcmcldocimages (ncommonclientnumber, cclientcode, ntrannumber, ndocumentid, cdocumentdescription,
+      cfilename, pscanneddocument, dscandate, cexporttype, nholder, cpannumber)
+  VALUES (incommonclientnumber, icclientcode,
+      (SELECT coalesce(max(ntrannumber), 0) + 1 FROM zensatro.tblcmcldocimages WHERE ncommonclientnumber = incommonclientnumber),
+      lndoc, coalesce((SELECT cdocdesc FROM zensatro.tblckycdocument WHERE cdocid = indocumentid),
+                      (SELECT cproofdesc FROM zensatro.tblcmproof WHERE cproofid = indocumentid), icdocfolder),
+      icfilename, zensatro.import_file_bytes(icfilename), current_date, icexporttype, inholder, icpoapannumber);
+  oresult := '99Document Saved Successfully';
+END $$;
+
+-- sp_clientcdslsign: starts a client's signature (CDSL for its DP id; L&D with DP id 0): the old image goes.
+CREATE PROCEDURE zensatro.sp_clientcdslsign(OUT oresult varchar, IN indpid numeric, IN incommonclientnumber varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  IF indpid = 0 THEN
+    DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = incommonclientnumber::numeric;
+  ELSE
+    DELETE FROM zensatro.tblcdslclsignature WHERE ncommonclientnumber = incommonclientnumber::numeric;
+  END IF;
+  oresult := '99Signature Record Created';
+END $$;
+
+-- sp_storeldclsign: keeps the L&D signature sent into the import folder (<client number>.bmp) and marks it scanned.
+CREATE PROCEDURE zensatro.sp_storeldclsign(OUT oresult varchar, IN incommonclientnumber numeric, IN icsignfolder varchar,
+    IN innoofsigns numeric)
+LANGUAGE plpgsql AS $$
+BEGIN
+  INSERT INTO zensatro.tblldclsignature (ncommonclientnumber, pscannedimage)
+  VALUES (incommonclientnumber, zensatro.import_file_bytes(incommonclientnumber || '.bmp'));
+  UPDATE zensatro.tblclmast SET cldsignscanned = 'Y' WHERE ncommonclientnumber = incommonclientnumber;
+  oresult := '99Signature Stored Successfully';
+END $$;
