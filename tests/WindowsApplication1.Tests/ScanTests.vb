@@ -172,4 +172,41 @@ Public Class ScanTests
         End Using
     End Sub
 
+    ''' <summary>Upload documents: a client code brings the client and its KRA category's CKYC documents; the file picked
+    ''' for a document is sent by FTP and, on Yes, kept by SP_SCANDOCUMENT (db/143) and listed back from the database
+    ''' with its bytes.</summary>
+    <Fact>
+    Public Sub UploadDocumentsUploadsAClientsFileAndListsItBack()
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuUploadDocuments", Any).GetValue(menu)
+        Dim file = Picture("pancard.jpg")
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Try
+                LoginTests.Answering(Sub() button.PerformClick())
+                Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmUploadDocuments")
+                Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
+                Field(f, "ctxtClientCode").Text = "SCAN01"
+                Quiet(Picking(Nothing, Sub() handler("ctxtClientCode_Validated", EventArgs.Empty)))
+                Assert.Equal("SUNIL KAMAT", CStr(Field(f, "ctxtClientName").Text).Trim())
+                Field(f, "leDocId").EditValue = "1"
+                Assert.Equal("PAN CARD", CStr(Field(f, "leDocId").Text))
+                Quiet(Picking(file, Sub() handler("btnLoadDoc_ButtonClick", Nothing)))
+                Assert.Equal(file, CStr(Field(f, "btnLoadDoc").Text))
+                Assert.Equal({"Do You Want To Save", "Document Saved Successfully"}, Picking(Nothing, Sub() handler("cmdSave_Click", EventArgs.Empty)))
+                Assert.Contains("pancard.jpg", ftp.Received)
+                Dim rows = CType(CType(Field(f, "grConClientList"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows.Cast(Of DataRow)()
+                Dim saved = rows.Single(Function(r) CStr(r("CCLIENTCODE")) = "SCAN01")
+                Assert.Equal({"PAN CARD", "pancard.jpg"}, {CStr(saved("CDOCUMENTDESCRIPTION")), CStr(saved("CFILENAME"))})
+                Assert.Equal(IO.File.ReadAllBytes(file), CType(saved("PSCANNEDDOCUMENT"), Byte()))
+            Finally
+                ReportsTests.Execute("DELETE FROM zensatro.tblcmcldocimages WHERE ncommonclientnumber = 14301")
+                For Each x In menu.MdiChildren
+                    x.Dispose()
+                Next
+                button.Enabled = True
+                IO.Directory.Delete(IO.Path.GetDirectoryName(file), True)
+            End Try
+        End Using
+    End Sub
+
 End Class
