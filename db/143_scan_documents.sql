@@ -56,16 +56,22 @@ BEGIN
   oresult := '99Document Saved Successfully';
 END $$;
 
--- sp_clientcdslsign: starts a client's signature (CDSL for its DP id; L&D with DP id 0): the old image goes.
-CREATE PROCEDURE zensatro.sp_clientcdslsign(OUT oresult varchar, IN indpid numeric, IN incommonclientnumber varchar)
+-- sp_clientcdslsign: starts a client's signature (CDSL for its DP id; L&D with DP id 0): the old image goes. The scan
+-- screen gives the client number as text, the import screen as a number.
+CREATE PROCEDURE zensatro.sp_clientcdslsign(OUT oresult varchar, IN indpid numeric, IN incommonclientnumber numeric)
 LANGUAGE plpgsql AS $$
 BEGIN
   IF indpid = 0 THEN
-    DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = incommonclientnumber::numeric;
+    DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = incommonclientnumber;
   ELSE
-    DELETE FROM zensatro.tblcdslclsignature WHERE ncommonclientnumber = incommonclientnumber::numeric;
+    DELETE FROM zensatro.tblcdslclsignature WHERE ncommonclientnumber = incommonclientnumber;
   END IF;
   oresult := '99Signature Record Created';
+END $$;
+CREATE PROCEDURE zensatro.sp_clientcdslsign(OUT oresult varchar, IN indpid numeric, IN incommonclientnumber varchar)
+LANGUAGE plpgsql AS $$
+BEGIN
+  CALL zensatro.sp_clientcdslsign(oresult, indpid, incommonclientnumber::numeric);
 END $$;
 
 -- sp_storeldclsign: keeps the L&D signature sent into the import folder (<client number>.bmp) and marks it scanned.

@@ -209,4 +209,49 @@ Public Class ScanTests
         End Using
     End Sub
 
+    ''' <summary>Signature scanning (L&amp;D): an account type's clients are listed, the LD tick picks a client, and its
+    ''' signature, scanned from the picture picked in the scanner's window, is sent by FTP and stored (sp_clientcdslsign,
+    ''' sp_storeldclsign, db/143); a click on the client's row shows it again from the database.</summary>
+    <Fact>
+    Public Sub SignatureScanningStoresAClientsLdSignatureAndShowsItBack()
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuScan", Any).GetValue(menu)
+        Dim sign = Picture("sign.png")
+        Dim output = CStr(Global_("gcLocalOutPutFolder"))
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Try
+                IO.Directory.CreateDirectory(output & "\Sign\LD")
+                LoginTests.Answering(Sub() button.PerformClick())
+                Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmScanSignature")
+                Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
+                Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
+                CType(Field(f, "rdgrptypeofrecord"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 1
+                Field(f, "leActype").EditValue = 1
+                handler("leActype_Validating", New System.ComponentModel.CancelEventArgs())
+                Quiet(Picking(Nothing, Sub() handler("btnRefresh_Click", EventArgs.Empty)))
+                grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
+                Assert.True(grid.FocusedRowHandle >= 0)
+                grid.FocusedColumn = grid.Columns("CLD")
+                handler("repCheckSelection_CheckStateChanged", EventArgs.Empty)
+                Assert.Equal({"Signature Record Created", "Signature Stored Successfully"}, Picking(sign, Sub() handler("btnScanSignature_Click", EventArgs.Empty)))
+                Assert.Contains("14301.bmp", ftp.Received)
+
+                IO.File.Delete(output & "\Sign\LD\14301.bmp")
+                Dim row = grid.FocusedRowHandle
+                Quiet(Picking(Nothing, Sub() handler("grViewClient_RowCellClick", New DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), row, grid.Columns("CCLIENTCODE"), "SCAN01"))))
+                Dim shown As Object = Field(f, "AxImgMain")
+                Assert.EndsWith("image.bmp", CStr(CallByName(shown, "Image", CallType.Get)))
+                Assert.Equal(1, CInt(CallByName(shown, "PageCount", CallType.Get)))
+            Finally
+                ReportsTests.Execute("DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = 14301")
+                ReportsTests.Execute("UPDATE zensatro.tblclmast SET cldsignscanned = 'N' WHERE ncommonclientnumber = 14301")
+                For Each x In menu.MdiChildren
+                    x.Dispose()
+                Next
+                button.Enabled = True
+                IO.Directory.Delete(IO.Path.GetDirectoryName(sign), True)
+            End Try
+        End Using
+    End Sub
+
 End Class
