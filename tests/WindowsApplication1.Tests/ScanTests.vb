@@ -221,6 +221,7 @@ Public Class ScanTests
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
             Try
                 IO.Directory.CreateDirectory(output & "\Sign\LD")
+                IO.File.Delete(output & "\Sign\LD\14301.bmp")
                 LoginTests.Answering(Sub() button.PerformClick())
                 Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmScanSignature")
                 Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
@@ -242,6 +243,53 @@ Public Class ScanTests
                 Dim shown As Object = Field(f, "AxImgMain")
                 Assert.EndsWith("image.bmp", CStr(CallByName(shown, "Image", CallType.Get)))
                 Assert.Equal(1, CInt(CallByName(shown, "PageCount", CallType.Get)))
+            Finally
+                ReportsTests.Execute("DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = 14301")
+                ReportsTests.Execute("UPDATE zensatro.tblclmast SET cldsignscanned = 'N' WHERE ncommonclientnumber = 14301")
+                For Each x In menu.MdiChildren
+                    x.Dispose()
+                Next
+                button.Enabled = True
+                IO.Directory.Delete(IO.Path.GetDirectoryName(sign), True)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Scan and import signature (L&amp;D): the LD tick picks a listed client and Import takes its signature from
+    ''' the picture picked in the menu's file window, sends it by FTP and stores it (sp_clientcdslsign,
+    ''' sp_storeldclsign), so the client's signature is marked scanned with the picture's bytes.</summary>
+    <Fact>
+    Public Sub ScanAndImportSignatureImportsAClientsLdSignature()
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuScanImportSign", Any).GetValue(menu)
+        Dim sign = Picture("imported.png")
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Try
+                IO.Directory.CreateDirectory(CStr(Global_("gcLocalOutPutFolder")) & "\Sign\LD")
+                IO.File.Delete(CStr(Global_("gcLocalOutPutFolder")) & "\Sign\LD\14301.bmp")
+                LoginTests.Answering(Sub() button.PerformClick())
+                Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmscansignatureNew")
+                Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
+                Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
+                CType(Field(f, "rdgrptypeofrecord"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 1
+                handler("rdgrptypeofrecord_Validated", EventArgs.Empty)
+                Field(f, "leActype").EditValue = 1
+                Quiet(Picking(Nothing, Sub() handler("btnRefresh_Click", EventArgs.Empty)))
+                grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
+                Assert.True(grid.FocusedRowHandle >= 0)
+                grid.FocusedColumn = grid.Columns("CLD")
+                Quiet(Picking(Nothing, Sub() handler("repCheckSelection_CheckStateChanged", EventArgs.Empty)))
+                Dim shown = Picking(sign, Sub() handler("btnImportSign_Click", EventArgs.Empty))
+                ' Then the screen shows the stored file through Image.FromFile, which under Mono does not take the program's
+                ' backslash path (a GDI+ error); the signature is stored by then.
+                Assert.Equal({"Signature Record Created", "Signature Stored Successfully"}, shown.Take(2))
+                Assert.Contains("14301.bmp", ftp.Received)
+                Dim g = Program.GetType("WindowsApplication1.generalmodule")
+                Dim stored = CType(Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Any).Invoke(Nothing,
+                    {"SELECT pscannedimage, cldsignscanned FROM zensatro.tblldclsignature s, zensatro.tblclmast m WHERE s.ncommonclientnumber = 14301 AND m.ncommonclientnumber = 14301",
+                     g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), ""}), DataTable).Rows.Cast(Of DataRow).Single()
+                Assert.Equal(IO.File.ReadAllBytes(sign), CType(stored(0), Byte()))
+                Assert.Equal("Y", CStr(stored(1)))
             Finally
                 ReportsTests.Execute("DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = 14301")
                 ReportsTests.Execute("UPDATE zensatro.tblclmast SET cldsignscanned = 'N' WHERE ncommonclientnumber = 14301")
