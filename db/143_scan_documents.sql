@@ -1,12 +1,13 @@
 -- Scanned documents and signatures (client screen group A2-verify-transmit, its scanning half): scan document,
 -- signature scanning, scan and import signature and the upload of documents. The screens send each file by FTP into
 -- the import folder (utl_file_dir of v$parameter) and the procedures below keep it in the database, where the screens
--- read it back. Client SCAN01 (common client number 14301, an L&D account, type 1) has no document or signature yet.
+-- read it back. Client SCAN01 (common client number 14301, an L&D account, type 1, of the seeded user's branch HO) has no
+-- document or signature yet.
 ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS cldsignscanned varchar(1),
     ADD COLUMN IF NOT EXISTS ccdslsignscanned varchar(1), ADD COLUMN IF NOT EXISTS cnsdlsignscanned varchar(1);
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype,
-    cclientstatus, cldsignscanned, ccdslsignscanned, cnsdlsignscanned) VALUES
-(14301, 'SCAN01', 'SUNIL KAMAT', current_date, 1, 'A', 'N', 'N', 'N');
+    cclientstatus, cldsignscanned, ccdslsignscanned, cnsdlsignscanned, ccommonbranchcode) VALUES
+(14301, 'SCAN01', 'SUNIL KAMAT', current_date, 1, 'A', 'N', 'N', 'N', 'HO');
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber) VALUES (14301, 'HO', 'F01');
 INSERT INTO zensatro.tblldclchqprdet (ncommonclientnumber, cfirmnumber) VALUES (14301, 'F01');
 INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, centitycode) VALUES (14301, 1, 'I');

@@ -10,12 +10,12 @@ Public Class ScanTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static
 
     ''' <summary>Logs in as frmLogin does (HO) and gives frmMenu, the default instance the screens name.</summary>
-    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             Assert.Empty(LoginTests.Answering(Sub()
                                                   ok = login.OnLoginLoad()
-                                                  Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                                                  Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
                                                   ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
                                               End Sub))
             Assert.True(ok)
@@ -174,10 +174,13 @@ Public Class ScanTests
 
     ''' <summary>Upload documents: a client code brings the client and its KRA category's CKYC documents; the file picked
     ''' for a document is sent by FTP and, on Yes, kept by SP_SCANDOCUMENT (db/143) and listed back from the database
-    ''' with its bytes.</summary>
-    <Fact>
-    Public Sub UploadDocumentsUploadsAClientsFileAndListsItBack()
-        Dim menu = LoggedInMenu()
+    ''' with its bytes; on a Branch login through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub UploadDocumentsUploadsAClientsFileAndListsItBack(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu = LoggedInMenu(branch)
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuUploadDocuments", Any).GetValue(menu)
         Dim file = Picture("pancard.jpg")
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
@@ -205,6 +208,11 @@ Public Class ScanTests
                 Next
                 button.Enabled = True
                 IO.Directory.Delete(IO.Path.GetDirectoryName(file), True)
+                Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If host IsNot Nothing Then
+                    If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                    host.Dispose()
+                End If
             End Try
         End Using
     End Sub
