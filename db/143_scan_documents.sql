@@ -85,3 +85,8 @@ BEGIN
   UPDATE zensatro.tblclmast SET cldsignscanned = 'Y' WHERE ncommonclientnumber = incommonclientnumber;
   oresult := '99Signature Stored Successfully';
 END $$;
+
+-- The roles signature scanning (and scan and import signature) and scan document check (Checkrole), on their menu rows;
+-- the seeded user holds them through DBA.
+INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, nmenuindex, croletype) VALUES
+(14301, 'SCANSIGNATURE', 'Signature Scanning', 128, 'EDIT'), (14302, 'SCANDOCUMENT', 'Scanned Documents', 129, 'EDIT');
