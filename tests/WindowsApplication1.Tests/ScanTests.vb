@@ -32,24 +32,25 @@ Public Class ScanTests
         Return If(p IsNot Nothing, p.GetValue(f), f.GetType().GetField(name, Any).GetValue(f))
     End Function
 
+    ''' <summary>Each menu item opens its screen once for the seeded user, through the handler's own role and connection
+    ''' checks; the two upload items set the screen's caption for their kind of document.</summary>
     <Theory>
-    <InlineData("mnuScandoc", "frmScanDocument")>
-    <InlineData("mnuScan", "frmScanSignature")>
-    <InlineData("mnuScanImportSign", "frmscansignatureNew")>
-    <InlineData("mnuUploadDocuments", "frmUploadDocuments")>
-    <InlineData("mnuModifyUploadDocuments", "frmUploadDocuments")>
-    Public Sub MenuItemOpensItsScreen(item As String, screen As String)
+    <InlineData("mnuScandoc", "frmScanDocument", Nothing)>
+    <InlineData("mnuScan", "frmScanSignature", Nothing)>
+    <InlineData("mnuScanImportSign", "frmscansignatureNew", Nothing)>
+    <InlineData("mnuUploadDocuments", "frmUploadDocuments", "Upload & View Documents")>
+    <InlineData("mnuModifyUploadDocuments", "frmUploadDocuments", "Modify Upload & View Documents")>
+    Public Sub MenuItemOpensItsScreen(item As String, screen As String, caption As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
         Try
-            Dim shown = AdminUtilitiesTests.AnsweringYes(Sub()
-                                                             button.PerformClick()
-                                                             Application.DoEvents()
-                                                         End Sub)
-            Dim opened = menu.MdiChildren.Where(Function(f) f.GetType().Name = screen).ToList()
-            Assert.True(opened.Count = 1, String.Join(" | ", shown))
-            Assert.True(opened(0).Visible)
-            Assert.True(shown.Count = 0, String.Join(" | ", shown))
+            Quiet(Picking(Nothing, Sub()
+                                       button.PerformClick()
+                                       Application.DoEvents()
+                                   End Sub))
+            Dim opened = menu.MdiChildren.Single(Function(f) f.GetType().Name = screen)
+            Assert.True(opened.Visible)
+            If caption IsNot Nothing Then Assert.Equal(caption, opened.Text)
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
