@@ -7,7 +7,6 @@ Imports System.Drawing.Imaging
 Namespace ScanLibCtl
 
     Public Enum ScanToConstants
-        DisplayOnly = 0
         FileOnly = 2
     End Enum
 

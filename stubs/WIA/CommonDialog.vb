@@ -18,7 +18,6 @@ Namespace WIA
     End Enum
 
     Public Class FormatID
-        Public Const wiaFormatBMP As String = "{B96B3CAB-0728-11D3-9D7B-0000F81EF32E}"
         Public Const wiaFormatTIFF As String = "{B96B3CB1-0728-11D3-9D7B-0000F81EF32E}"
     End Class
 
