@@ -124,7 +124,7 @@ Public Class ScanTests
     ''' <summary>Scan document: the account type lists its clients, a ticked client's page is scanned (the picture picked
     ''' in the scanner's window) and saved: zipped, sent by FTP and kept by SP_SCANDOCUMENT (db/143); listed again, the
     ''' client is ticked as scanned and a click on its code brings its page back from the database (under Mono its
-    ''' thumbnails stay empty: the screen looks for "*.TIF", which finds no ".tif" file by that case).</summary>
+    ''' thumbnails stay empty: the screen looks for "*.TIF", which finds no ".tif" file by that case); Delete removes them.</summary>
     <Fact>
     Public Sub ScanDocumentScansSavesAndReadsBackAClientsPage()
         Dim menu = LoggedInMenu()
@@ -162,6 +162,12 @@ Public Class ScanTests
                 Using back = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(docs & "\SCAN01.tif")))
                     Assert.Equal(New Drawing.Size(60, 40), back.Size)
                 End Using
+
+                ' Delete, on Yes, removes the client's documents and unticks it.
+                Assert.Equal({"Do You Want To Delete All Images of This Record", "Documents Deleted Successfully"}, Picking(Nothing, Sub() f.GetType().GetMethod("btnDelete_Click", Any).Invoke(f, {Nothing, EventArgs.Empty})))
+                Assert.Equal(0, CInt(grid.GetRowCellValue(grid.FocusedRowHandle, "SCAN")))
+                refresh()
+                Assert.Equal(0, CInt(grid.GetRowCellValue(grid.FocusedRowHandle, "SCAN")))
             Finally
                 ReportsTests.Execute("DELETE FROM zensatro.tblcmcldocimages WHERE ncommonclientnumber = 14301")
                 For Each x In menu.MdiChildren
