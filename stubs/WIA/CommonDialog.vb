@@ -18,7 +18,6 @@ Namespace WIA
     End Enum
 
     Public Class FormatID
-        Public Const wiaFormatBMP As String = "{B96B3CAB-0728-11D3-9D7B-0000F81EF32E}"
         Public Const wiaFormatTIFF As String = "{B96B3CB1-0728-11D3-9D7B-0000F81EF32E}"
     End Class
 
@@ -47,8 +46,8 @@ Namespace WIA
 
         Public Sub SaveFile(Filename As String)
             If IO.File.Exists(Filename) Then Throw New IO.IOException("The file exists: " & Filename)
-            Using s As New IO.MemoryStream(mData), img = Image.FromStream(s)
-                img.Save(Filename, If(mFormat = WIA.FormatID.wiaFormatTIFF, ImageFormat.Tiff, ImageFormat.Bmp))
+            Using s As New IO.MemoryStream(mData), img = Image.FromStream(s), target As New IO.FileStream(Filename, IO.FileMode.CreateNew)
+                img.Save(target, If(mFormat = WIA.FormatID.wiaFormatTIFF, ImageFormat.Tiff, ImageFormat.Bmp))
             End Using
         End Sub
     End Class

@@ -10,12 +10,12 @@ Public Class ScanTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static
 
     ''' <summary>Logs in as frmLogin does (HO) and gives frmMenu, the default instance the screens name.</summary>
-    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             Assert.Empty(LoginTests.Answering(Sub()
                                                   ok = login.OnLoginLoad()
-                                                  Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                                                  Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
                                                   ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
                                               End Sub))
             Assert.True(ok)
@@ -32,24 +32,25 @@ Public Class ScanTests
         Return If(p IsNot Nothing, p.GetValue(f), f.GetType().GetField(name, Any).GetValue(f))
     End Function
 
+    ''' <summary>Each menu item opens its screen once for the seeded user, through the handler's own role and connection
+    ''' checks; the two upload items set the screen's caption for their kind of document.</summary>
     <Theory>
-    <InlineData("mnuScandoc", "frmScanDocument")>
-    <InlineData("mnuScan", "frmScanSignature")>
-    <InlineData("mnuScanImportSign", "frmscansignatureNew")>
-    <InlineData("mnuUploadDocuments", "frmUploadDocuments")>
-    <InlineData("mnuModifyUploadDocuments", "frmUploadDocuments")>
-    Public Sub MenuItemOpensItsScreen(item As String, screen As String)
+    <InlineData("mnuScandoc", "frmScanDocument", Nothing)>
+    <InlineData("mnuScan", "frmScanSignature", Nothing)>
+    <InlineData("mnuScanImportSign", "frmscansignatureNew", Nothing)>
+    <InlineData("mnuUploadDocuments", "frmUploadDocuments", "Upload & View Documents")>
+    <InlineData("mnuModifyUploadDocuments", "frmUploadDocuments", "Modify Upload & View Documents")>
+    Public Sub MenuItemOpensItsScreen(item As String, screen As String, caption As String)
         Dim menu = LoggedInMenu()
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
         Try
-            Dim shown = AdminUtilitiesTests.AnsweringYes(Sub()
-                                                             button.PerformClick()
-                                                             Application.DoEvents()
-                                                         End Sub)
-            Dim opened = menu.MdiChildren.Where(Function(f) f.GetType().Name = screen).ToList()
-            Assert.True(opened.Count = 1, String.Join(" | ", shown))
-            Assert.True(opened(0).Visible)
-            Assert.True(shown.Count = 0, String.Join(" | ", shown))
+            Quiet(Picking(Nothing, Sub()
+                                       button.PerformClick()
+                                       Application.DoEvents()
+                                   End Sub))
+            Dim opened = menu.MdiChildren.Single(Function(f) f.GetType().Name = screen)
+            Assert.True(opened.Visible)
+            If caption IsNot Nothing Then Assert.Equal(caption, opened.Text)
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
@@ -58,6 +59,262 @@ Public Class ScanTests
             ' Both upload items' handlers disable the Upload item.
             CType(Field(menu, "mnuUploadDocuments"), DevExpress.XtraBars.BarItem).Enabled = True
         End Try
+    End Sub
+
+    ''' <summary>Asserts that the action showed no message, naming those it showed.</summary>
+    Private Shared Sub Quiet(shown As List(Of String))
+        Assert.True(shown.Count = 0, String.Join(" | ", shown))
+    End Sub
+
+    ''' <summary>Runs the action answering Yes to each message box (closing one that asks nothing) and picking the file
+    ''' in a file window it opens (typed into its name box, then Open); gives the messages' texts.</summary>
+    Private Shared Function Picking(file As String, action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not LoginTests.StoppingThumbnails(x)).ToList()
+                                   Dim all = Controls(f).ToList()
+                                   Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                   If name IsNot Nothing Then
+                                       name.Text = file
+                                       Dim open = all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open")
+                                       f.BeginInvoke(New MethodInvoker(AddressOf open.PerformClick))
+                                       Continue For
+                                   End If
+                                   shown.Add(CStr(f.GetType().GetField("msgbox_text", Any)?.GetValue(f)))
+                                   Dim yes = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                   If yes IsNot Nothing Then yes.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    Private Shared Iterator Function Controls(c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each x In Controls(child)
+                Yield x
+            Next
+        Next
+    End Function
+
+    Private Shared Function Global_(name As String) As Object
+        Return Program.GetType("WindowsApplication1.generalmodule").GetField(name).GetValue(Nothing)
+    End Function
+
+    ''' <summary>A small picture file, as a scanner would give a page, in a folder of its own.</summary>
+    Private Shared Function Picture(name As String) As String
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "h31d-scan-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim file = IO.Path.Combine(folder, name)
+        Using b As New Drawing.Bitmap(60, 40), g = Drawing.Graphics.FromImage(b)
+            g.Clear(Drawing.Color.White)
+            g.DrawLine(Drawing.Pens.Black, 5, 30, 55, 10)
+            b.Save(file, If(name.EndsWith(".jpg"), Drawing.Imaging.ImageFormat.Jpeg, Drawing.Imaging.ImageFormat.Png))
+        End Using
+        Return file
+    End Function
+
+    ''' <summary>Scan document: the account type lists its clients, a ticked client's page is scanned (the picture picked
+    ''' in the scanner's window) and saved: zipped, sent by FTP and kept by SP_SCANDOCUMENT (db/143); listed again, the
+    ''' client is ticked as scanned and a click on its code brings its page back from the database (under Mono its
+    ''' thumbnails stay empty: the screen looks for "*.TIF", which finds no ".tif" file by that case); Delete removes them.</summary>
+    <Fact>
+    Public Sub ScanDocumentScansSavesAndReadsBackAClientsPage()
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuScandoc", Any).GetValue(menu)
+        Dim page = Picture("page.png")
+        Dim docs = CStr(Global_("gcLocalOutPutFolder")) & "\DOCUMENT"
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Try
+                IO.Directory.CreateDirectory(docs)
+                LoginTests.Answering(Sub() button.PerformClick())
+                Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmScanDocument")
+                Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Dim refresh = Sub()
+                                  Field(f, "leActype").EditValue = 1
+                                  f.GetType().GetMethod("leActype_Validating", Any).Invoke(f, {Nothing, New System.ComponentModel.CancelEventArgs()})
+                                  Quiet(Picking(Nothing, Sub() CType(Field(f, "btnRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+                                  grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
+                              End Sub
+                refresh()
+                Assert.True(grid.FocusedRowHandle >= 0)
+                Assert.Equal(0, CInt(grid.GetRowCellValue(grid.FocusedRowHandle, "SCAN")))
+                grid.SetRowCellValue(grid.FocusedRowHandle, "SCAN", 1)
+                Quiet(Picking(page, Sub() CType(Field(f, "btnStartScan"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+                Dim shown As Object = Field(f, "AxImgMain")
+                Assert.Equal(1, CInt(CallByName(shown, "PageCount", CallType.Get)))
+                Quiet(Picking(Nothing, Sub() f.GetType().GetMethod("btnSave_Click", Any).Invoke(f, {Nothing, EventArgs.Empty})))
+                Assert.Contains("SCAN01.zip", ftp.Received)
+
+                ' Listed again, the client is ticked; its page comes back from the database, not from the local file.
+                IO.File.Delete(docs & "\SCAN01.tif")
+                refresh()
+                Assert.True(CInt(grid.GetRowCellValue(grid.FocusedRowHandle, "SCAN")) = 1, "ticked as scanned")
+                grid.FocusedColumn = grid.Columns("CCLIENTCODE")
+                Quiet(Picking(Nothing, Sub() f.GetType().GetMethod("grViewClient_Click", Any).Invoke(f, {grid, EventArgs.Empty})))
+                Using back = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(docs & "\SCAN01.tif")))
+                    Assert.Equal(New Drawing.Size(60, 40), back.Size)
+                End Using
+
+                ' Delete, on Yes, removes the client's documents and unticks it.
+                Assert.Equal({"Do You Want To Delete All Images of This Record", "Documents Deleted Successfully"}, Picking(Nothing, Sub() f.GetType().GetMethod("btnDelete_Click", Any).Invoke(f, {Nothing, EventArgs.Empty})))
+                Assert.Equal(0, CInt(grid.GetRowCellValue(grid.FocusedRowHandle, "SCAN")))
+                refresh()
+                Assert.Equal(0, CInt(grid.GetRowCellValue(grid.FocusedRowHandle, "SCAN")))
+            Finally
+                ReportsTests.Execute("DELETE FROM zensatro.tblcmcldocimages WHERE ncommonclientnumber = 14301")
+                For Each x In menu.MdiChildren
+                    x.Dispose()
+                Next
+                button.Enabled = True
+                IO.Directory.Delete(IO.Path.GetDirectoryName(page), True)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Upload documents: a client code brings the client and its KRA category's CKYC documents; the file picked
+    ''' for a document is sent by FTP and, on Yes, kept by SP_SCANDOCUMENT (db/143) and listed back from the database
+    ''' with its bytes; on a Branch login through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub UploadDocumentsUploadsAClientsFileAndListsItBack(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu = LoggedInMenu(branch)
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuUploadDocuments", Any).GetValue(menu)
+        Dim file = Picture("pancard.jpg")
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Try
+                LoginTests.Answering(Sub() button.PerformClick())
+                Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmUploadDocuments")
+                Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
+                Field(f, "ctxtClientCode").Text = "SCAN01"
+                Quiet(Picking(Nothing, Sub() handler("ctxtClientCode_Validated", EventArgs.Empty)))
+                Assert.Equal("SUNIL KAMAT", CStr(Field(f, "ctxtClientName").Text).Trim())
+                Field(f, "leDocId").EditValue = "1"
+                Assert.Equal("PAN CARD", CStr(Field(f, "leDocId").Text))
+                Quiet(Picking(file, Sub() handler("btnLoadDoc_ButtonClick", Nothing)))
+                Assert.Equal(file, CStr(Field(f, "btnLoadDoc").Text))
+                Assert.Equal({"Do You Want To Save", "Document Saved Successfully"}, Picking(Nothing, Sub() handler("cmdSave_Click", EventArgs.Empty)))
+                Assert.Contains("pancard.jpg", ftp.Received)
+                Dim rows = CType(CType(Field(f, "grConClientList"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows.Cast(Of DataRow)()
+                Dim saved = rows.Single(Function(r) CStr(r("CCLIENTCODE")) = "SCAN01")
+                Assert.Equal({"PAN CARD", "pancard.jpg"}, {CStr(saved("CDOCUMENTDESCRIPTION")), CStr(saved("CFILENAME"))})
+                Assert.Equal(IO.File.ReadAllBytes(file), CType(saved("PSCANNEDDOCUMENT"), Byte()))
+            Finally
+                ReportsTests.Execute("DELETE FROM zensatro.tblcmcldocimages WHERE ncommonclientnumber = 14301")
+                For Each x In menu.MdiChildren
+                    x.Dispose()
+                Next
+                button.Enabled = True
+                IO.Directory.Delete(IO.Path.GetDirectoryName(file), True)
+                Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If host IsNot Nothing Then
+                    If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                    host.Dispose()
+                End If
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Signature scanning (L&amp;D): an account type's clients are listed, the LD tick picks a client, and its
+    ''' signature, scanned from the picture picked in the scanner's window, is sent by FTP and stored (sp_clientcdslsign,
+    ''' sp_storeldclsign, db/143); a click on the client's row shows it again from the database.</summary>
+    <Fact>
+    Public Sub SignatureScanningStoresAClientsLdSignatureAndShowsItBack()
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuScan", Any).GetValue(menu)
+        Dim sign = Picture("sign.png")
+        Dim output = CStr(Global_("gcLocalOutPutFolder"))
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Try
+                IO.Directory.CreateDirectory(output & "\Sign\LD")
+                IO.File.Delete(output & "\Sign\LD\14301.bmp")
+                LoginTests.Answering(Sub() button.PerformClick())
+                Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmScanSignature")
+                Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
+                Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
+                CType(Field(f, "rdgrptypeofrecord"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 1
+                Field(f, "leActype").EditValue = 1
+                handler("leActype_Validating", New System.ComponentModel.CancelEventArgs())
+                Quiet(Picking(Nothing, Sub() handler("btnRefresh_Click", EventArgs.Empty)))
+                grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
+                Assert.True(grid.FocusedRowHandle >= 0)
+                grid.FocusedColumn = grid.Columns("CLD")
+                handler("repCheckSelection_CheckStateChanged", EventArgs.Empty)
+                Assert.Equal({"Signature Record Created", "Signature Stored Successfully"}, Picking(sign, Sub() handler("btnScanSignature_Click", EventArgs.Empty)))
+                Assert.Contains("14301.bmp", ftp.Received)
+
+                IO.File.Delete(output & "\Sign\LD\14301.bmp")
+                Dim row = grid.FocusedRowHandle
+                Quiet(Picking(Nothing, Sub() handler("grViewClient_RowCellClick", New DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), row, grid.Columns("CCLIENTCODE"), "SCAN01"))))
+                Dim shown As Object = Field(f, "AxImgMain")
+                Assert.EndsWith("image.bmp", CStr(CallByName(shown, "Image", CallType.Get)))
+                Assert.Equal(1, CInt(CallByName(shown, "PageCount", CallType.Get)))
+            Finally
+                ReportsTests.Execute("DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = 14301")
+                ReportsTests.Execute("UPDATE zensatro.tblclmast SET cldsignscanned = 'N' WHERE ncommonclientnumber = 14301")
+                For Each x In menu.MdiChildren
+                    x.Dispose()
+                Next
+                button.Enabled = True
+                IO.Directory.Delete(IO.Path.GetDirectoryName(sign), True)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Scan and import signature (L&amp;D): the LD tick picks a listed client and Import takes its signature from
+    ''' the picture picked in the menu's file window, sends it by FTP and stores it (sp_clientcdslsign,
+    ''' sp_storeldclsign), so the client's signature is marked scanned with the picture's bytes.</summary>
+    <Fact>
+    Public Sub ScanAndImportSignatureImportsAClientsLdSignature()
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuScanImportSign", Any).GetValue(menu)
+        Dim sign = Picture("imported.png")
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Try
+                IO.Directory.CreateDirectory(CStr(Global_("gcLocalOutPutFolder")) & "\Sign\LD")
+                IO.File.Delete(CStr(Global_("gcLocalOutPutFolder")) & "\Sign\LD\14301.bmp")
+                LoginTests.Answering(Sub() button.PerformClick())
+                Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmscansignatureNew")
+                Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
+                Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
+                CType(Field(f, "rdgrptypeofrecord"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 1
+                handler("rdgrptypeofrecord_Validated", EventArgs.Empty)
+                Field(f, "leActype").EditValue = 1
+                Quiet(Picking(Nothing, Sub() handler("btnRefresh_Click", EventArgs.Empty)))
+                grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
+                Assert.True(grid.FocusedRowHandle >= 0)
+                grid.FocusedColumn = grid.Columns("CLD")
+                Quiet(Picking(Nothing, Sub() handler("repCheckSelection_CheckStateChanged", EventArgs.Empty)))
+                Dim shown = Picking(sign, Sub() handler("btnImportSign_Click", EventArgs.Empty))
+                ' Then the screen shows the stored file through Image.FromFile, which under Mono does not take the program's
+                ' backslash path (a GDI+ error); the signature is stored by then.
+                Assert.Equal({"Signature Record Created", "Signature Stored Successfully"}, shown.Take(2))
+                Assert.Contains("14301.bmp", ftp.Received)
+                Dim g = Program.GetType("WindowsApplication1.generalmodule")
+                Dim stored = CType(Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Any).Invoke(Nothing,
+                    {"SELECT pscannedimage, cldsignscanned FROM zensatro.tblldclsignature s, zensatro.tblclmast m WHERE s.ncommonclientnumber = 14301 AND m.ncommonclientnumber = 14301",
+                     g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), ""}), DataTable).Rows.Cast(Of DataRow).Single()
+                Assert.Equal(IO.File.ReadAllBytes(sign), CType(stored(0), Byte()))
+                Assert.Equal("Y", CStr(stored(1)))
+            Finally
+                ReportsTests.Execute("DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = 14301")
+                ReportsTests.Execute("UPDATE zensatro.tblclmast SET cldsignscanned = 'N' WHERE ncommonclientnumber = 14301")
+                For Each x In menu.MdiChildren
+                    x.Dispose()
+                Next
+                button.Enabled = True
+                IO.Directory.Delete(IO.Path.GetDirectoryName(sign), True)
+            End Try
+        End Using
     End Sub
 
 End Class
