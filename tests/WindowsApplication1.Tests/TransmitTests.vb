@@ -98,19 +98,40 @@ Public Class TransmitTests
         End Try
     End Sub
 
-    ''' <summary>Edit Client Code: an active client's code is changed to the new one typed.</summary>
-    <Fact>
-    Public Sub ActiveClientsCodeIsChanged()
-        Dim opened = OtherMastersTests.Opened("mnuEditClCode", "frmEditClientcode")
-        Dim screen = opened.Screen
+    ''' <summary>Edit Client Code: an active client's code is changed to the new one typed; on a Branch login through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub ActiveClientsCodeIsChanged(branch As Boolean)
+        Dim host = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
         Try
-            OtherMastersTests.Type(screen, "ctxtOldclcode", "EC1413")
-            OtherMastersTests.Type(screen, "ctxtNewclcode", "EC1413N")
-            Dim shown = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdChange").PerformClick())
+            opened = OtherMastersTests.Opened("mnuEditClCode", "frmEditClientcode", branch)
+            OtherMastersTests.Type(opened.Screen, "ctxtOldclcode", "EC1413")
+            OtherMastersTests.Type(opened.Screen, "ctxtNewclcode", "EC1413N")
+            Dim shown = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(opened.Screen, "cmdChange").PerformClick())
             Assert.Contains("Client Code Changed Successfully", shown)
             Assert.Equal("EC1413N", OtherMastersTests.Rows("select cclientcode from tblclmast where ncommonclientnumber = 1413").Rows(0)(0))
         Finally
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
             ReportsTests.Execute("update tblclmast set cclientcode = 'EC1413' where ncommonclientnumber = 1413")
+            If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+            If host IsNot Nothing Then
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                host.Dispose()
+            End If
+        End Try
+    End Sub
+
+    ''' <summary>Edit Client Code with the new code left empty says so and changes nothing.</summary>
+    <Fact>
+    Public Sub BlankNewClientCodeIsRefused()
+        Dim opened = OtherMastersTests.Opened("mnuEditClCode", "frmEditClientcode")
+        Try
+            OtherMastersTests.Type(opened.Screen, "ctxtOldclcode", "EC1413")
+            Assert.Contains("New Client Code cannot be left blank", OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(opened.Screen, "cmdChange").PerformClick()))
+            Assert.Equal("EC1413", OtherMastersTests.Rows("select cclientcode from tblclmast where ncommonclientnumber = 1413").Rows(0)(0))
+        Finally
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
