@@ -74,9 +74,9 @@ Public Class InwardTests
     ''' <summary>Form Tracker for H.O. Dispatched opens from its menu item; Add numbers a new transaction, the branch
     ''' (CDSLHO, db/119) and the courier (db/142) are entered, Refresh lists the branch's active clients, the two ticked
     ''' ones are accepted, and Save sends the screen's file by FTP and keeps both forms (PK_INOUTDOCS); the transaction
-    ''' is then listed with its courier and two documents.</summary>
+    ''' is then listed with its courier and two documents, found again with its forms, and Delete removes one.</summary>
     <Fact>
-    Public Sub FormTrackerDispatchedSavesAndReadsBackAnEntry()
+    Public Sub FormTrackerDispatchedSavesFindsAndDeletesAnEntry()
         Dim menu = LoggedInMenu()
         ReportsTests.Execute("DELETE FROM zensatro.tblinoutdocs")
         Dim screen As Form = Nothing
@@ -109,6 +109,19 @@ Public Class InwardTests
                 Dim kept = CType(Member(screen, "grvwcourierDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
                 Assert.Equal("CITY COURIER", kept.GetRowCellValue(0, "Courier").ToString())
                 Assert.Equal("2", kept.GetRowCellValue(0, "Qty").ToString())
+
+                ' Clicking the transaction lists its forms and shows its branch; Delete removes the focused form.
+                kept.FocusedRowHandle = 0
+                Invoke(screen, "grvwcourierDetails_RowCellClick", kept, Nothing)
+                Dim forms = CType(Member(screen, "grvwSelectedCourier"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Dim codes = {forms.GetRowCellValue(0, "ClientCode").ToString(), forms.GetRowCellValue(1, "ClientCode").ToString()}
+                Assert.Equal({"FT1401", "FT1402"}, codes.OrderBy(Function(c) c))
+                Assert.Equal("CDSLHO", CType(Member(screen, "ctxtBranch"), Control).Text)
+                forms.FocusedRowHandle = 0
+                Dim deleted = AdminUtilitiesTests.AnsweringYes(Sub() Toolbar(screen, "Delete"))
+                Assert.Equal({"Do You Want To Delete", "Record Deleted Successfully"}, deleted)
+                Assert.Equal("1", kept.GetRowCellValue(0, "Qty").ToString())
+                Assert.Equal(codes(1), forms.GetRowCellValue(0, "ClientCode").ToString())
             End Using
         Finally
             LoginTests.Answering(Sub()
