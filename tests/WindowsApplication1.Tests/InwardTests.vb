@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
@@ -14,12 +15,12 @@ Public Class InwardTests
         Return t.GetField(name, Hidden).GetValue(target)
     End Function
 
-    Private Shared Function LoggedInMenu() As WindowsApplication1.frmMenu
+    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             Dim shown = LoginTests.Answering(Sub()
                                                  ok = login.OnLoginLoad()
-                                                 GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                                                 GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
                                                  ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
                                              End Sub)
             Assert.True(ok, String.Join(" | ", shown))
@@ -74,10 +75,14 @@ Public Class InwardTests
     ''' <summary>Form Tracker for H.O. Dispatched opens from its menu item; Add numbers a new transaction, the branch
     ''' (CDSLHO, db/119) and the courier (db/142) are entered, Refresh lists the branch's active clients, the two ticked
     ''' ones are accepted, and Save sends the screen's file by FTP and keeps both forms (PK_INOUTDOCS); the transaction
-    ''' is then listed with its courier and two documents, found again with its forms, and Delete removes one.</summary>
-    <Fact>
-    Public Sub FormTrackerDispatchedSavesFindsAndDeletesAnEntry()
-        Dim menu = LoggedInMenu()
+    ''' is then listed with its courier and two documents, found again with its forms, and Delete removes one; after an
+    ''' HO login and after a Branch login, whose data calls go through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub FormTrackerDispatchedSavesFindsAndDeletesAnEntry(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu = LoggedInMenu(branch)
         ReportsTests.Execute("DELETE FROM zensatro.tblinoutdocs")
         Dim screen As Form = Nothing
         Try
@@ -123,6 +128,30 @@ Public Class InwardTests
                 Assert.Equal("1", kept.GetRowCellValue(0, "Qty").ToString())
                 Assert.Equal(codes(1), forms.GetRowCellValue(0, "ClientCode").ToString())
             End Using
+        Finally
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            LoginTests.Answering(Sub()
+                                     If screen IsNot Nothing AndAlso Not screen.IsDisposed Then screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+            If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
+        End Try
+    End Sub
+
+    ''' <summary>The dispatched form tracker's Save, before any client's form is accepted into the entry, asks for the
+    ''' complete information and keeps nothing.</summary>
+    <Fact>
+    Public Sub FormTrackerDispatchedRefusesASaveWithoutForms()
+        Dim menu = LoggedInMenu()
+        Dim screen As Form = Nothing
+        Try
+            LoginTests.Answering(Sub() CType(Member(menu, "mnuFormtrackerfordispatch"), DevExpress.XtraBars.BarItem).PerformClick())
+            screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmFormTrackerDispatched)().Single()
+            Dim shown = AdminUtilitiesTests.AnsweringYes(Sub()
+                                                             Toolbar(screen, "Add")
+                                                             Toolbar(screen, "Save")
+                                                         End Sub)
+            Assert.Equal({"Please Insert The Complete Information"}, shown)
         Finally
             LoginTests.Answering(Sub()
                                      If screen IsNot Nothing AndAlso Not screen.IsDisposed Then screen.Dispose()
