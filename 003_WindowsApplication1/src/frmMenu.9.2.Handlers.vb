@@ -27,14 +27,6 @@ Partial Public Class frmMenu
         mnuEditClCode.Enabled = False
     End Sub
 
-    Private Sub mnuFormtrackerforreceipt_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerforreceipt.ItemClick
-
-        MainformDisplay()
-        frmFormTrackerReceived.MdiParent = Me
-        frmFormTrackerReceived.Show()
-        mnuFormtrackerforreceipt.Enabled = False
-    End Sub
-
     Private Sub mnuInOutMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInOutMaster.ItemClick
 
         MainformDisplay()

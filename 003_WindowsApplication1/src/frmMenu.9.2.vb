@@ -266,6 +266,14 @@ Partial Public Class frmMenu
         mnuFormtrackerfordispatch.Enabled = False
     End Sub
 
+    Private Sub mnuFormtrackerforreceipt_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerforreceipt.ItemClick
+
+        MainformDisplay()
+        frmFormTrackerReceived.MdiParent = Me
+        frmFormTrackerReceived.Show()
+        mnuFormtrackerforreceipt.Enabled = False
+    End Sub
+
     Private Sub mnuCouriermast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCouriermast.ItemClick
 
         MainformDisplay()

@@ -159,4 +159,28 @@ Public Class InwardTests
                                  End Sub)
         End Try
     End Sub
+
+    ''' <summary>Form Tracker for HO Received opens from its menu item with its layout (its date, courier and client
+    ''' grids); its code stays out, as its queries are hidden strings.</summary>
+    <Fact>
+    Public Sub FormTrackerReceivedOpensFromItsMenuItem()
+        Dim menu = LoggedInMenu()
+        Dim screen As Form = Nothing
+        Try
+            Dim item = CType(Member(menu, "mnuFormtrackerforreceipt"), DevExpress.XtraBars.BarItem)
+            Dim shown = LoginTests.Answering(Sub()
+                                                 item.PerformClick()
+                                                 Application.DoEvents()
+                                                 screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmFormTrackerReceived)().SingleOrDefault()
+                                             End Sub)
+            Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
+            Assert.False(item.Enabled)
+            Assert.True(CType(Member(screen, "grConSelectedCourier"), Control).Visible)
+        Finally
+            LoginTests.Answering(Sub()
+                                     If screen IsNot Nothing AndAlso Not screen.IsDisposed Then screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
 End Class
