@@ -27,14 +27,6 @@ Partial Public Class frmMenu
         mnuEditClCode.Enabled = False
     End Sub
 
-    Private Sub mnuInOutMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInOutMaster.ItemClick
-
-        MainformDisplay()
-        frmInward.MdiParent = Me
-        frmInward.Show()
-        mnuInOutMaster.Enabled = False
-    End Sub
-
     Private Sub mnumodificationLet_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnumodificationLet.ItemClick
         ' MainformDisplay is not called here. All four letter menu items are disabled together
         ' while this shared instance is open. pnMenuIndex is set before Show.

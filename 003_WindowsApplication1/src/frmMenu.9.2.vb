@@ -433,6 +433,14 @@ Partial Public Class frmMenu
         mnuldrefmast.Enabled = False
     End Sub
 
+    Private Sub mnuInOutMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInOutMaster.ItemClick
+
+        MainformDisplay()
+        frmInward.MdiParent = Me
+        frmInward.Show()
+        mnuInOutMaster.Enabled = False
+    End Sub
+
     Private Sub mnuldBankModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBankModification.ItemClick
         MainformDisplay()
         frmBankDetailMaster.MdiParent = Me

@@ -183,4 +183,30 @@ Public Class InwardTests
                                  End Sub)
         End Try
     End Sub
+
+    ''' <summary>Inward/Outward opens from its menu item with its layout (its tabs, with the inward page's grids and
+    ''' fields); its code stays out (its pieces call other programs' names that no file holds).</summary>
+    <Fact>
+    Public Sub InwardOutwardOpensFromItsMenuItem()
+        Dim menu = LoggedInMenu()
+        Dim screen As Form = Nothing
+        Try
+            Dim item = CType(Member(menu, "mnuInOutMaster"), DevExpress.XtraBars.BarItem)
+            Dim shown = LoginTests.Answering(Sub()
+                                                 item.PerformClick()
+                                                 Application.DoEvents()
+                                                 screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmInward)().SingleOrDefault()
+                                             End Sub)
+            Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
+            Assert.False(item.Enabled)
+            Dim tabs = CType(Member(screen, "TabMain"), DevExpress.XtraTab.XtraTabControl)
+            Assert.Equal(4, tabs.TabPages.Count)
+            Assert.True(CType(Member(screen, "ctxtInClientCode"), Control).Visible)
+        Finally
+            LoginTests.Answering(Sub()
+                                     If screen IsNot Nothing AndAlso Not screen.IsDisposed Then screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
 End Class
