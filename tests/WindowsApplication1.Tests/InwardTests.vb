@@ -75,12 +75,12 @@ Public Class InwardTests
     ''' <summary>Form Tracker for H.O. Dispatched opens from its menu item; Add numbers a new transaction, the branch
     ''' (CDSLHO, db/119) and the courier (db/142) are entered, Refresh lists the branch's active clients, the two ticked
     ''' ones are accepted, and Save sends the screen's file by FTP and keeps both forms (PK_INOUTDOCS); the transaction
-    ''' is then listed with its courier and two documents, found again with its forms, and Delete removes one; after an
-    ''' HO login and after a Branch login, whose data calls go through the service's host.</summary>
+    ''' is then listed with its courier and two documents, found again with its forms, Edit gives them a new reference and
+    ''' Delete removes one; after an HO login and after a Branch login, whose data calls go through the service's host.</summary>
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
-    Public Sub FormTrackerDispatchedSavesFindsAndDeletesAnEntry(branch As Boolean)
+    Public Sub FormTrackerDispatchedSavesFindsEditsAndDeletesAnEntry(branch As Boolean)
         Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
         Dim menu = LoggedInMenu(branch)
         ReportsTests.Execute("DELETE FROM zensatro.tblinoutdocs")
@@ -122,11 +122,24 @@ Public Class InwardTests
                 Dim codes = {forms.GetRowCellValue(0, "ClientCode").ToString(), forms.GetRowCellValue(1, "ClientCode").ToString()}
                 Assert.Equal({"FT1401", "FT1402"}, codes.OrderBy(Function(c) c))
                 Assert.Equal("CDSLHO", CType(Member(screen, "ctxtBranch"), Control).Text)
+                ' Edit: a new reference goes to each form of the transaction and is kept.
+                forms.FocusedRowHandle = 0
+                Dim edited = AdminUtilitiesTests.AnsweringYes(Sub()
+                                                                  Toolbar(screen, "Edit")
+                                                                  CType(Member(screen, "ctxtrefcode"), Control).Text = "HD0042"
+                                                                  Invoke(screen, "ctxtrefcode_Validating", screen, New System.ComponentModel.CancelEventArgs())
+                                                                  Toolbar(screen, "Save")
+                                                              End Sub)
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, edited)
+                Assert.Equal("HD0042", kept.GetRowCellValue(0, "Refno").ToString())
+                kept.FocusedRowHandle = 0
+                Invoke(screen, "grvwcourierDetails_RowCellClick", kept, Nothing)
+                Dim other = forms.GetRowCellValue(1, "ClientCode").ToString()
                 forms.FocusedRowHandle = 0
                 Dim deleted = AdminUtilitiesTests.AnsweringYes(Sub() Toolbar(screen, "Delete"))
                 Assert.Equal({"Do You Want To Delete", "Record Deleted Successfully"}, deleted)
                 Assert.Equal("1", kept.GetRowCellValue(0, "Qty").ToString())
-                Assert.Equal(codes(1), forms.GetRowCellValue(0, "ClientCode").ToString())
+                Assert.Equal(other, forms.GetRowCellValue(0, "ClientCode").ToString())
             End Using
         Finally
             GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
