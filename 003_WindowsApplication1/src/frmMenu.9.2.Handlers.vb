@@ -12,22 +12,6 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuFormtrackerforreceipt_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerforreceipt.ItemClick
-
-        MainformDisplay()
-        frmFormTrackerReceived.MdiParent = Me
-        frmFormTrackerReceived.Show()
-        mnuFormtrackerforreceipt.Enabled = False
-    End Sub
-
-    Private Sub mnuInOutMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInOutMaster.ItemClick
-
-        MainformDisplay()
-        frmInward.MdiParent = Me
-        frmInward.Show()
-        mnuInOutMaster.Enabled = False
-    End Sub
-
     Private Sub mnumodificationLet_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnumodificationLet.ItemClick
         ' MainformDisplay is not called here. All four letter menu items are disabled together
         ' while this shared instance is open. pnMenuIndex is set before Show.

@@ -281,6 +281,14 @@ Partial Public Class frmMenu
         mnuFormtrackerfordispatch.Enabled = False
     End Sub
 
+    Private Sub mnuFormtrackerforreceipt_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFormtrackerforreceipt.ItemClick
+
+        MainformDisplay()
+        frmFormTrackerReceived.MdiParent = Me
+        frmFormTrackerReceived.Show()
+        mnuFormtrackerforreceipt.Enabled = False
+    End Sub
+
     Private Sub mnuCouriermast_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCouriermast.ItemClick
 
         MainformDisplay()
@@ -438,6 +446,14 @@ Partial Public Class frmMenu
         frmLdReferenceMaster.MdiParent = Me
         frmLdReferenceMaster.Show()
         mnuldrefmast.Enabled = False
+    End Sub
+
+    Private Sub mnuInOutMaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInOutMaster.ItemClick
+
+        MainformDisplay()
+        frmInward.MdiParent = Me
+        frmInward.Show()
+        mnuInOutMaster.Enabled = False
     End Sub
 
     Private Sub mnuldBankModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldBankModification.ItemClick
