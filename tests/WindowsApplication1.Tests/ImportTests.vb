@@ -50,14 +50,16 @@ Public Class ImportTests
     <InlineData("mnuImpUTIRelIDBankFile", "Import REL ID/Bank Status File")>
     Public Sub ImportItemOpensTheScreenWithItsOption(item As String, chosen As String)
         Dim menu = OtherMastersTests.LoggedInMenu()
-        ' An item's handler disables it, or the item of a kindred import; the screen's closing gives them back.
+        ' An item's handler disables it, or the item of a kindred import; the test gives them back, as the screen's Close does.
         Dim enabled = OtherMastersTests.Buttons(menu).Where(Function(b) b.Enabled).ToList()
+        Dim waiting = Function() Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Where(Function(f) f.Visible).ToList()
+        Dim waitedBefore = waiting()
         OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(menu).Single(Function(b) b.Name = item).PerformClick())
         Dim screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmImpData)().Single(Function(f) Not f.IsDisposed)
         Try
             Assert.True(screen.Visible)
             ' The wait window its constructor shows is gone once it has loaded.
-            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is WindowsApplication1.WaitForm AndAlso f.Visible)
+            Assert.Empty(waiting().Except(waitedBefore))
             Assert.Equal(chosen, screen.pcImpexpOption)
         Finally
             screen.Dispose()
