@@ -266,4 +266,13 @@ Partial Public Class frmMenu
         frmFatcaDetailsExport.Show()
         mnuFATCAdetailsExp.Enabled = False
     End Sub
+
+    Private Sub mnuDalvezoBulkImp_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoBulkImp.ItemClick
+        MainformDisplay()
+        ' frmRgrBulkimpdata is opened without a role check. Its option is set before Show.
+        frmRgrBulkimpdata.MdiParent = Me
+        frmRgrBulkimpdata.pcImpexpOption = "Dalvezo Bulk Import"
+        frmRgrBulkimpdata.Show()
+        mnuDalvezoBulkImp.Enabled = False
+    End Sub
 End Class

@@ -9,49 +9,11 @@ Partial Public Class frmRgrBulkimpdata
     Inherits DevExpress.XtraEditors.XtraForm
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents cmbBulkOption As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents BarManagerImpdata As DevExpress.XtraBars.BarManager
-    Friend WithEvents Bar As DevExpress.XtraBars.Bar
-    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents grpMain As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents lblTUSRecno As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents Stylelbl As DevExpress.XtraEditors.StyleController
-    Friend WithEvents lblTSRecno As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblTrecno As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents picedit As DevExpress.XtraEditors.PictureEdit
-    Friend WithEvents lblLoading As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblUnsucess As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblsucess As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lbltotal As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblTUSRec As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblTRec As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblTSRec As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents LblCaption As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
-    Friend WithEvents ImageList As System.Windows.Forms.ImageList
-    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents hylnkSampleFile As DevExpress.XtraEditors.HyperLinkEdit
-    Friend WithEvents hylnkBankMaster As DevExpress.XtraEditors.HyperLinkEdit
-    Friend WithEvents lblFirm As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lefirm As DevExpress.XtraEditors.LookUpEdit
-    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents leMaster As DevExpress.XtraEditors.LookUpEdit
     ''' <summary>
     ''' A Windows Forms timer raises Tick on the UI thread, so its handler may update controls
     ''' directly.
     ''' </summary>
-    Friend WithEvents tmImport As System.Windows.Forms.Timer
-    Friend WithEvents Grmain As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents grConMain As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grVwMain As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
-    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
-    Friend WithEvents ChartBar As DevExpress.XtraCharts.ChartControl
 
     Dim StrOutFile As String = ""
     Dim StrCashout As String = ""

@@ -15,6 +15,7 @@ Public Class FileImportTests
     <InlineData("mnuLdClientImport", "frmLDClientImport")>
     <InlineData("mnuFATCAdetailsExp", "frmFatcaDetailsExport")>
     <InlineData("mnuImpDalvezoXml", "FrmDalvezoImporting")>
+    <InlineData("mnuDalvezoBulkImp", "frmRgrBulkimpdata")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim shown As List(Of String) = Nothing
         Dim opened = OpenFromMenu(item, screen, shown)
