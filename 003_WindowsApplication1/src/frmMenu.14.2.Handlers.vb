@@ -42,12 +42,6 @@ Partial Public Class frmMenu
         mnuRgClResponse.Enabled = False
     End Sub
 
-    Private Sub mnuImpDalvezoSign_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoSign.ItemClick
-        FrmDalvezoSignImport.MdiParent = Me
-        FrmDalvezoSignImport.Show()
-        mnuImpDalvezoSign.Enabled = False
-    End Sub
-
     Private Sub mnurptPCRModifyLet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptPCRModifyLet.ItemClick
 
         ' pnMenuIndex is set on the default instance before it is shown. The related menu items

@@ -416,4 +416,10 @@ Partial Public Class frmMenu
         FrmDalvezoImporting.Show()
         mnuImpDalvezoXml.Enabled = False
     End Sub
+
+    Private Sub mnuImpDalvezoSign_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpDalvezoSign.ItemClick
+        FrmDalvezoSignImport.MdiParent = Me
+        FrmDalvezoSignImport.Show()
+        mnuImpDalvezoSign.Enabled = False
+    End Sub
 End Class

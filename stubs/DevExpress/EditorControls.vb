@@ -52,6 +52,24 @@ Namespace DevExpress.XtraEditors.Controls
         HideTextEditor
     End Enum
 
+    Public Enum PictureStoreMode
+        [Default]
+        [Object]
+        Image
+        ByteArray
+    End Enum
+
+    ''' <summary>The context menu an image or picture editor is about to show.</summary>
+    Public Class BeforeShowMenuEventArgs
+        Inherits EventArgs
+        Public Sub New(menu As DevExpress.Utils.Menu.DXPopupMenu)
+            Me.Menu = menu
+        End Sub
+        Public ReadOnly Property Menu As DevExpress.Utils.Menu.DXPopupMenu
+    End Class
+
+    Public Delegate Sub BeforeShowMenuEventHandler(sender As Object, e As BeforeShowMenuEventArgs)
+
     Public Enum PictureSizeMode
         Clip
         Stretch

@@ -399,10 +399,19 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim v = ListSource.GetValue(r, field)
                 If v IsNot Nothing OrElse FieldType(field) IsNot Nothing Then Return v
             End If
+            Dim col = If(TryCast(column, GridColumn), Columns.ColumnByFieldName(field))
+            If col IsNot Nothing AndAlso col.UnboundType <> UnboundColumnType.Bound Then
+                Dim e As New CustomColumnDataEventArgs(col, GetDataSourceRowIndex(rowHandle), r, True)
+                RaiseEvent CustomUnboundColumnData(Me, e)
+                If e.Value IsNot Nothing Then Return e.Value
+            End If
             Dim values As Dictionary(Of String, Object) = Nothing
             If _unbound.TryGetValue(RowKey(r), values) AndAlso values.ContainsKey(field) Then Return values(field)
             Return Nothing
         End Function
+
+        ''' <summary>Asks the screen for an unbound column's value as a cell is read.</summary>
+        Public Event CustomUnboundColumnData As CustomColumnDataEventHandler
 
         Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
             Return GetRowCellValue(rowHandle, CObj(fieldName))
@@ -1011,11 +1020,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             BestFitColumns()
         End Sub
 
-        Public ReadOnly Property GroupCount As Integer
-            Get
-                Return 0
-            End Get
-        End Property
+        ''' <summary>How many of the sorted columns group the rows, as the designers set it; the grid draws no groups.</summary>
+        Public Property GroupCount As Integer
 
         Public Sub BeginSort()
         End Sub

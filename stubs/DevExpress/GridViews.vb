@@ -19,6 +19,11 @@ Namespace DevExpress.Data
         Public ReadOnly Property Action As CollectionChangeAction
         Public ReadOnly Property ControllerRow As Integer
     End Class
+
+    ''' <summary>The grids' data controller settings; the stand-in's grids run on the UI thread only.</summary>
+    Public NotInheritable Class CurrencyDataController
+        Public Shared Property DisableThreadingProblemsDetection As Boolean
+    End Class
 End Namespace
 
 Namespace DevExpress.XtraEditors.Controls
@@ -58,6 +63,13 @@ Namespace DevExpress.XtraGrid
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Base
+    Public Enum GridAnimationType
+        [Default]
+        NeverAnimate
+        AnimateAllContent
+        AnimateFocusedItem
+    End Enum
+
     Public Delegate Sub FocusedRowChangedEventHandler(sender As Object, e As FocusedRowChangedEventArgs)
     Public Delegate Sub FocusedColumnChangedEventHandler(sender As Object, e As FocusedColumnChangedEventArgs)
     Public Delegate Sub CellValueChangedEventHandler(sender As Object, e As CellValueChangedEventArgs)
@@ -191,6 +203,7 @@ Namespace DevExpress.XtraGrid.Views.Base
     End Class
 
     Public Class OptionsView
+        Public Property AnimationType As Base.GridAnimationType
         Public Property ShowGroupPanel As Boolean = True
         Public Property ShowIndicator As Boolean = True
         Public Property ShowFooter As Boolean

@@ -134,6 +134,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property Value As Object
     End Class
 
+    Public Delegate Sub CustomColumnDataEventHandler(sender As Object, e As CustomColumnDataEventArgs)
+
     Public Class RowFilterEventArgs
         Inherits EventArgs
         Public Sub New(listSourceRow As Integer)

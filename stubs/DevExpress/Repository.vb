@@ -275,6 +275,14 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
     End Class
 
+    ''' <summary>A grid cell's image shown in a drop-down.</summary>
+    Public Class RepositoryItemImageEdit
+        Inherits RepositoryItemPopupBase
+        Public Property PictureStoreMode As PictureStoreMode
+        Public Property SizeMode As PictureSizeMode
+        Public Event BeforeShowMenu As BeforeShowMenuEventHandler
+    End Class
+
     Public Class RepositoryItemPopupBase
         Inherits RepositoryItemButtonEdit
         Public ReadOnly Property AppearanceDropDown As New AppearanceObject
@@ -658,6 +666,7 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemPictureEdit
         Inherits RepositoryItem
+        Public Property PictureStoreMode As PictureStoreMode
         Public Property ShowMenu As Boolean = True
         Public Property SizeMode As PictureSizeMode
         Public Property PictureAlignment As ContentAlignment = ContentAlignment.MiddleCenter

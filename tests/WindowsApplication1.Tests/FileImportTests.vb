@@ -16,6 +16,7 @@ Public Class FileImportTests
     <InlineData("mnuFATCAdetailsExp", "frmFatcaDetailsExport")>
     <InlineData("mnuImpDalvezoXml", "FrmDalvezoImporting")>
     <InlineData("mnuDalvezoBulkImp", "frmRgrBulkimpdata")>
+    <InlineData("mnuImpDalvezoSign", "FrmDalvezoSignImport")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim shown As List(Of String) = Nothing
         Dim opened = OpenFromMenu(item, screen, shown)
