@@ -42,3 +42,16 @@ Namespace My.Resources
         End Property
     End Module
 End Namespace
+
+' The JV file export's load and exit (frmJVFileExportNew.vb) name two members no file holds; its other pieces are
+' another program's.
+Partial Public Class frmJVFileExport
+    ' The lists its load would fill are the other program's (its firm, series and state look-ups read that
+    ' program's tables through FetchData), which no file of this program holds: nothing to load here.
+    Private Sub LoadControls()
+    End Sub
+
+    Private Sub HandleError(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+End Class

@@ -13,7 +13,6 @@ Imports DevExpress.XtraEditors.Repository
 Imports CCMService.Entity
 Imports CCMDLL
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmJVFileExport
     Inherits DevExpress.XtraEditors.XtraForm
 
@@ -104,7 +103,7 @@ Partial Public Class frmJVFileExport
         Me.Left = 0
         ' The window's close button is disabled, so leaving the screen normally goes through
         ' btnExit, which re-enables the menu entry.
-        Cdb.LD_DisableCloseButton(Me.Handle)
+        commFUnctions.LD_DisableCloseButton(Me.Handle)
         Me.TabControl.SelectedTabPage = Me.tabClientDet
         Me.tabClientDet.PageVisible = True
         Me.tabFileStatus.PageVisible = True
@@ -121,7 +120,7 @@ Partial Public Class frmJVFileExport
         Me.btnExport.Enabled = False
         ' Checked maps to 1 and unchecked, grayed or null to 0, so the check column always holds a
         ' decimal 0 or 1.
-        With repChkEdit
+        With selectedCheckbox
             .ValueChecked = CDec(1)
             .ValueUnchecked = CDec(0)
             .ValueGrayed = CDec(0)

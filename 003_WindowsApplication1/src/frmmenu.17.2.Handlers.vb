@@ -89,18 +89,6 @@ Partial Public Class frmMenu
         mnucvlkradetails.Enabled = False
     End Sub
 
-    Private Sub mnuJVfileExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJVfileExport.ItemClick
-        Dim pnAction As String = "JVFileExport"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        frmJVFileExport.MdiParent = Me
-        frmJVFileExport.Show()
-        mnuJVfileExport.Enabled = False
-    End Sub
-
     Private Sub mnuImportBulkUID_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImportBulkUID.ItemClick
         Dim pnAction As String = "ImpBulkUIDDetails"
         Dim pnReason As String = ""

@@ -17,6 +17,7 @@ Public Class FileImportTests
     <InlineData("mnuImpDalvezoXml", "FrmDalvezoImporting")>
     <InlineData("mnuDalvezoBulkImp", "frmRgrBulkimpdata")>
     <InlineData("mnuImpDalvezoSign", "FrmDalvezoSignImport")>
+    <InlineData("mnuJVfileExport", "frmJVFileExport")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
         Dim shown As List(Of String) = Nothing
         Dim opened = OpenFromMenu(item, screen, shown)
