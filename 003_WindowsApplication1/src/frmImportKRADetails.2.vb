@@ -28,7 +28,7 @@ Public Class frmImportKRADetails
             ' leaves the form and the menu as they are.
             If XtraMessageBox.Show("Do You Want To Exit", "ZENSATRO -" & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 mbFormClose = True
-                frmMenu.mnuViewNSDLMultiDPRec.Enabled = True
+                frmMenu.mnuImportKRADetails.Enabled = True
                 Me.Close()
             End If
         Catch ex As Exception

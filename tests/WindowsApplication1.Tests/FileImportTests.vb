@@ -174,6 +174,24 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>Import KRA Details: Exit asks first; No leaves it open, Yes closes it and gives its menu item back.</summary>
+    <Fact>
+    Public Sub KraDetailsExitClosesAndGivesItsMenuItemBack()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuImportKRADetails", "frmImportKRADetails", shown)
+        Try
+            Dim [exit] = Field(Of DevExpress.XtraEditors.SimpleButton)(opened.Screen, "cmdExit")
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Doing(Sub() [exit].PerformClick(), DialogResult.No))
+            Assert.True(opened.Screen.Visible)
+            Assert.False(opened.Button.Enabled)
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Doing(Sub() [exit].PerformClick()))
+            Assert.False(opened.Screen.Visible)
+            Assert.True(opened.Button.Enabled)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
         Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
