@@ -180,3 +180,58 @@ BEGIN
   INSERT INTO zensatro.tblccmdbudet VALUES (icusername, icxmlfilename, lnlisted::varchar, now());
   oresult := '99' || lnlisted || ' listed individual(s) read';
 END $$;
+
+-- Client Import from View (frmClientViewImport, New clients): the KYC front office's pending forms, seen through its
+-- views (dbo.VW_LD_PRIMARYINFORMATION and dbo.VW_LD_KYCINFORMATION over CMKYCLINK, kept here as tables of those
+-- names); the ticked form codes (a quoted, comma-separated list, or all pending ones) become clients of the firm
+-- chosen (pk_clientviewimport.readxml, each with its line of the import log) and are marked imported
+-- (sp_updateSqlData), so they are listed no more.
+CREATE SCHEMA dbo;
+GRANT USAGE ON SCHEMA dbo TO dba;
+CREATE TABLE dbo.vw_ld_primaryinformation ("form code" varchar(20), "holder" integer, "statusflag" varchar(1),
+    "firmnumber" varchar(10), "account type" integer);
+CREATE TABLE dbo.vw_ld_kycinformation ("form code" varchar(20), "Holder" integer, "client name" varchar(100));
+GRANT ALL ON ALL TABLES IN SCHEMA dbo TO dba;
+INSERT INTO dbo.vw_ld_primaryinformation VALUES ('KF1468', 1, 'P', '1', 1), ('KF1469', 1, 'P', '1', 1);
+INSERT INTO dbo.vw_ld_kycinformation VALUES ('KF1468', 1, 'SEEMA JAIN'), ('KF1469', 1, 'VIJAY RAO');
+-- Oracle's TO_CLOB, which the import log's query names (a text is its own CLOB here).
+CREATE FUNCTION public.to_clob(text) RETURNS text LANGUAGE sql IMMUTABLE AS $$ SELECT $1 $$;
+CREATE TABLE zensatro.tblimportlog (ntransactionid numeric, cclientcode varchar(20), cfirmnumber varchar(10),
+    nholder integer, cuser varchar(100), ddate timestamp, cimportstatus varchar(1), cfilename varchar(400),
+    cinfo varchar(4000), coption varchar(20), cmessage_type varchar(40));
+CREATE SCHEMA pk_clientviewimport;
+GRANT USAGE ON SCHEMA pk_clientviewimport TO dba;
+CREATE PROCEDURE pk_clientviewimport.readxml(OUT oresult varchar, icfilename varchar, icfiledirectory varchar,
+    icfirmnumber varchar, inselectall varchar, icformcode varchar, icuserid varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lntran numeric;
+  r record;
+  n numeric;
+BEGIN
+  SELECT coalesce(max(ntransactionid), 0) + 1 INTO lntran FROM zensatro.tblimportlog;
+  FOR r IN SELECT a."form code" AS formcode, b."client name" AS cname, a."account type" AS accounttype
+           FROM dbo.vw_ld_primaryinformation a JOIN dbo.vw_ld_kycinformation b
+             ON b."form code" = a."form code" AND b."Holder" = a."holder"
+           WHERE a."holder" = 1 AND a."statusflag" = 'P' AND a."firmnumber" = icfirmnumber
+             AND (inselectall = '1' OR '''' || a."form code" || '''' = ANY (string_to_array(icformcode, ','))) LOOP
+    SELECT coalesce(max(ncommonclientnumber), 0) + 1 INTO n FROM zensatro.tblclmast;
+    INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype)
+      VALUES (n, r.formcode, r.cname, current_date, r.accounttype);
+    INSERT INTO zensatro.tblcldetails (ncommonclientnumber) VALUES (n);
+    INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (n, icfirmnumber, 'HO');
+    INSERT INTO zensatro.tblimportlog VALUES (lntran, r.formcode, icfirmnumber, 1, icuserid, now(), 'S', icfilename, '',
+      'CLIMP', 'Informational');
+  END LOOP;
+  oresult := '99';
+END $$;
+CREATE PROCEDURE pk_clientviewimport.sp_updatesqldata(OUT oresult varchar, icformcode varchar, inselectall varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE k integer;
+BEGIN
+  UPDATE dbo.vw_ld_primaryinformation a SET "statusflag" = 'I'
+  WHERE a."statusflag" = 'P' AND EXISTS (SELECT 1 FROM zensatro.tblclmast m WHERE m.cclientcode = a."form code")
+    AND (inselectall = '1' OR '''' || a."form code" || '''' = ANY (string_to_array(icformcode, ',')));
+  GET DIAGNOSTICS k = ROW_COUNT;
+  oresult := '99~' || k || ' Client(s) Imported';
+END $$;

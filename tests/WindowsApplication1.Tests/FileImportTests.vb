@@ -192,6 +192,39 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Client Import from View (New): Refresh lists the firm's pending forms of the KYC front office's views; Save sends
+    ''' the ticked form codes' file by FTP and, asked, makes them clients (pk_clientviewimport), shows the import log and
+    ''' lists them no more.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientViewImportMakesTheTickedFormsClients()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuClientImportView", "frmClientViewImport", shown)
+        Dim screen = opened.Screen
+        Try
+            Assert.Equal("New", Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmboption").Text)
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirmNumber").EditValue = "1"
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientViewImport")
+            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "FORM CODE"))).ToList()
+            Assert.Empty(OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()))
+            Assert.Equal({"KF1468", "KF1469"}, listed().OrderBy(Function(c) c).ToArray())
+            grid.SetRowCellValue(listed().IndexOf("KF1468"), "Select", "1")
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
+                Assert.Single(ftp.Received)
+            End Using
+            Assert.Equal({"Do You Want To Import", "1 Client(s) Imported"}, shown)
+            Dim kept = OtherMastersTests.Rows("select m.cclientname, d.cfirmnumber from tblclmast m join tblldcldetails d on d.ncommonclientnumber = m.ncommonclientnumber where m.cclientcode = 'KF1468'")
+            Assert.Equal({"SEEMA JAIN:1"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+            Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grconImportStats").DataSource, DataTable)
+            Assert.Equal({"KF1468:Success"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("ClientCode") & ":" & r("Status")).ToArray())
+            Assert.Equal({"KF1469"}, listed().ToArray())
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
         Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
