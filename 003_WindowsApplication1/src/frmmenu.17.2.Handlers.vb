@@ -58,16 +58,6 @@ Partial Public Class frmMenu
         mnuBeneficiaryIDMapping.Enabled = False
     End Sub
 
-    Private Sub mnuJVfileExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuJVfileExport.ItemClick
-        Dim pnAction As String = "JVFileExport"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        frmJVFileExport.MdiParent = Me
-        frmJVFileExport.Show()
-        mnuJVfileExport.Enabled = False
     End Sub
 
     Private Sub mnuNSDLPOAmod_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
