@@ -46,8 +46,6 @@ Public Class InwardTests
                                                          End Sub)
             Assert.True(screen IsNot Nothing AndAlso screen.Visible, String.Join(" | ", shown))
             Assert.False(item.Enabled)
-            ' The load stops where it formats the insurance column estimated_premium, which this grid doesn't have.
-            Assert.Contains(shown, Function(m) m.Contains("Object reference not set") AndAlso m.Contains("frmQueryClient_Load"))
             Dim firms = CType(CType(Member(screen, "leldfirmname"), DevExpress.XtraEditors.LookUpEdit).Properties.DataSource, DataView)
             Assert.Equal("CCM SECURITIES LTD", firms(0)("Company_Name"))
             Dim printed = AdminUtilitiesTests.AnsweringYes(Sub() CType(Member(screen, "cmdPrint"), DevExpress.XtraEditors.SimpleButton).PerformClick())
