@@ -3,7 +3,7 @@ Imports System.IO
 Imports DevExpress.XtraEditors
 
 ' Members that this program's pieces of frmClientTransmit (.2.2, .3.2, .4.2) call or whose buttons they enable, and
-' that no piece of it holds: written from those callers and from frmClientReTransmit's pieces of the same program,
+' that no piece of this program's version holds (the other version's save is another program's): written from those callers and from frmClientReTransmit's pieces of the same program,
 ' which hold the same jobs for clients already transmitted.
 Partial Public Class frmClientTransmit
     Inherits DevExpress.XtraEditors.XtraForm
@@ -70,7 +70,7 @@ Partial Public Class frmClientTransmit
             If grVwTransmit.GetRowCellValue(lnrow, "CCHK1") = 1 Then lnticked += 1
         Next
         If lnticked = 0 Then
-            XtraMessageBox.Show("No Records Selected to Transmit", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            XtraMessageBox.Show("There is no Data Selected to Transmit", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
             Exit Sub
         End If
         Dim fileName As String = "Transmit" & Format(Now, "hhmmss") & CInt(Rnd() * 10).ToString.Trim & ".csv"
@@ -113,7 +113,7 @@ Partial Public Class frmClientTransmit
                 .Add("icbackoffcdsl¥I¥C¥" & gcBACKOFFICECDSL)
                 .Add("icbackoffnsdl¥I¥C¥" & gcBACKOFFICENSDL)
             End With
-            ' The package follows the depositories the account type reaches, as the retransmit's routing names them.
+            ' The package follows the depositories the account type reaches (its LD, CDSL and NSDL connections); db/141 holds PK_TRANSMITLD's.
             Dim lcpackage As String = "ZENSATRO.PK_TRANSMITLD"
             If mcCDSLconn = "Y" And mcNSDLconn = "Y" Then
                 lcpackage = IIf(mcLDconn = "Y", "ZENSATRO.PK_TRANSMITLDCDSLNSDL", "ZENSATRO.PK_TRANSMITCDSLNSDL")

@@ -68,7 +68,7 @@ Public Class TransmitTests
             ChooseAccountType(screen, 1)
             OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
-                Assert.Contains("No Records Selected to Transmit", OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick()))
+                Assert.Contains("There is no Data Selected to Transmit", OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick()))
                 Assert.Empty(ftp.Received)
             End Using
         Finally
