@@ -33,15 +33,41 @@ Namespace AxImgeditLibCtl
             End Get
         End Property
 
-        ''' <summary>The TIFF compression of the file (tag 259; 0 for other files).</summary>
+        ''' <summary>The compression of the file as the control numbers it (0 unknown, 1 none, 2 CCITT Group 3 1D, 3 Modified
+        ''' Huffman, 4 PackBits, 5 CCITT Group 4, 6 JPEG, 8 Group 3 2D, 9 LZW), from its TIFF Compression tag (259).</summary>
         Public ReadOnly Property CompressionType As Integer
             Get
-                If mPages.Count = 0 OrElse Not mPages(0).PropertyIdList.Contains(259) Then Return 0
-                Return BitConverter.ToUInt16(mPages(0).GetPropertyItem(259).Value, 0)
+                Select Case Tag(259, 0)
+                    Case 1 : Return 1
+                    Case 2 : Return 3
+                    Case 3 : Return If((Tag(292, 0) And 1) = 1, 8, 2)
+                    Case 4 : Return 5
+                    Case 5 : Return 9
+                    Case 6, 7 : Return 6
+                    Case 32773 : Return 4
+                    Case Else : Return 0
+                End Select
             End Get
         End Property
 
+        ''' <summary>The options of a CCITT-compressed file (0 for others): EOL 1 (Group 3), Packed Lines 2, Compressed LTR 8
+        ''' (FillOrder tag 266 is 1), Expand LTR 16 (TIFF's pixel order), Negate 32 (black is zero, tag 262 is 1).</summary>
         Public ReadOnly Property CompressionInfo As Integer
+            Get
+                Dim c = Tag(259, 0)
+                If c < 2 OrElse c > 4 Then Return 0
+                Return If(c = 3, 1, 0) Or 2 Or If(Tag(266, 1) = 1, 8, 0) Or 16 Or If(Tag(262, 0) = 1, 32, 0)
+            End Get
+        End Property
+
+        ''' <summary>A short TIFF tag of the file's first page, or the default.</summary>
+        Private Function Tag(id As Integer, [default] As Integer) As Integer
+            If mPages.Count = 0 Then Return [default]
+            Using s As New MemoryStream(IO.File.ReadAllBytes(mFile)), img = Drawing.Image.FromStream(s)
+                If Not img.PropertyIdList.Contains(id) Then Return [default]
+                Return BitConverter.ToUInt16(img.GetPropertyItem(id).Value, 0)
+            End Using
+        End Function
 
         Public Event DblClick As EventHandler
 

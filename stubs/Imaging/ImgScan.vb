@@ -1,6 +1,6 @@
 ' Stand-in for AxScanLibCtl.AxImgScan, the scanner ActiveX control, and its ScanLibCtl constants (not the real control):
 ' there is no scanner here, so the device is a picture file that StartScan asks for in a file window; the picture is
-' written to the file named by Image, in FileType, as a new file or as pages added to it.
+' written to the file named by Image, in FileType, as a new file (a TIFF picked for a TIFF as it is) or as pages added to it.
 Imports System.ComponentModel
 Imports System.Drawing.Imaging
 
@@ -51,6 +51,11 @@ Namespace AxScanLibCtl
                 picked = d.FileName
             End Using
             RaiseEvent ScanStarted(Me, EventArgs.Empty)
+            ' A TIFF page to a new TIFF comes as the device gave it, in its own compression.
+            If FileType = ScanLibCtl.FileTypeConstants.TIFF AndAlso PageOption <> ScanLibCtl.PageOptionConstants.AppendPages AndAlso Pages.FormatOf(picked).Equals(ImageFormat.Tiff) Then
+                IO.File.Copy(picked, Image, True)
+                Return 0
+            End If
             Dim all = If(PageOption = ScanLibCtl.PageOptionConstants.AppendPages, Pages.Read(Image), New List(Of Bitmap))
             all.AddRange(Pages.Read(picked))
             Pages.Write(all, Image, If(FileType = ScanLibCtl.FileTypeConstants.BMP_Bitmap, ImageFormat.Bmp, ImageFormat.Tiff))

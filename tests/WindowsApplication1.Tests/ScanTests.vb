@@ -104,6 +104,13 @@ Public Class ScanTests
         Next
     End Function
 
+    ''' <summary>The one row the SQL gives, read through the program's LD_DataTable.</summary>
+    Private Shared Function Stored(sql As String) As DataRow
+        Dim g = Program.GetType("WindowsApplication1.generalmodule")
+        Return CType(Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Any).Invoke(Nothing,
+            {sql, g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), ""}), DataTable).Rows.Cast(Of DataRow).Single()
+    End Function
+
     Private Shared Function Global_(name As String) As Object
         Return Program.GetType("WindowsApplication1.generalmodule").GetField(name).GetValue(Nothing)
     End Function
@@ -181,14 +188,16 @@ Public Class ScanTests
 
     ''' <summary>Upload documents: a client code brings the client and its KRA category's CKYC documents; the file picked
     ''' for a document is sent by FTP and, on Yes, kept by SP_SCANDOCUMENT (db/143) and listed back from the database
-    ''' with its bytes; on a Branch login through the service's host.</summary>
+    ''' with its bytes; on a Branch login through the service's host. Modify upload documents keeps it under the
+    ''' modification number typed (sp_modifyscandocument) and lists that modification's documents.</summary>
     <Theory>
-    <InlineData(False)>
-    <InlineData(True)>
-    Public Sub UploadDocumentsUploadsAClientsFileAndListsItBack(branch As Boolean)
+    <InlineData("mnuUploadDocuments", False)>
+    <InlineData("mnuUploadDocuments", True)>
+    <InlineData("mnuModifyUploadDocuments", False)>
+    Public Sub UploadDocumentsUploadsAClientsFileAndListsItBack(item As String, branch As Boolean)
         Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
         Dim menu = LoggedInMenu(branch)
-        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuUploadDocuments", Any).GetValue(menu)
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
         Dim file = Picture("pancard.jpg")
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
             Try
@@ -198,6 +207,7 @@ Public Class ScanTests
                 Field(f, "ctxtClientCode").Text = "SCAN01"
                 Quiet(Picking(Nothing, Sub() handler("ctxtClientCode_Validated", EventArgs.Empty)))
                 Assert.Equal("SUNIL KAMAT", CStr(Field(f, "ctxtClientName").Text).Trim())
+                If item = "mnuModifyUploadDocuments" Then Field(f, "ctxtTranNumber").Text = "7"
                 Field(f, "leDocId").EditValue = "1"
                 Assert.Equal("PAN CARD", CStr(Field(f, "leDocId").Text))
                 Quiet(Picking(file, Sub() handler("btnLoadDoc_ButtonClick", Nothing)))
@@ -210,10 +220,12 @@ Public Class ScanTests
                 Assert.Equal(IO.File.ReadAllBytes(file), CType(saved("PSCANNEDDOCUMENT"), Byte()))
             Finally
                 ReportsTests.Execute("DELETE FROM zensatro.tblcmcldocimages WHERE ncommonclientnumber = 14301")
+                ReportsTests.Execute("DELETE FROM zensatro.tblcmclmodifydocimages WHERE ncommonclientnumber = 14301")
                 For Each x In menu.MdiChildren
                     x.Dispose()
                 Next
                 button.Enabled = True
+                CType(Field(menu, "mnuUploadDocuments"), DevExpress.XtraBars.BarItem).Enabled = True
                 IO.Directory.Delete(IO.Path.GetDirectoryName(file), True)
                 Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
                 If host IsNot Nothing Then
@@ -270,6 +282,88 @@ Public Class ScanTests
         End Using
     End Sub
 
+    ''' <summary>Signature scanning (CDSL and NSDL): the CDSL tick of a CDSL client (type 2) scans its signature (a BMP under
+    ''' its "b" name), sends it by FTP and stores it for its DP id (sp_clientcdslsign, sp_storecdslclsign); the NSDL tick of
+    ''' an NSDL client (type 4) refuses a scan that is no CCITT Group 4 TIFF (CompressionInfo 26, CompressionType 5) with
+    ''' the screen's message and stores one that is, with its signatories (sp_createclsign, sp_scansignature). A click
+    ''' on the client's row shows the stored signature again from the database.</summary>
+    <Theory>
+    <InlineData("CCDSL", 2, "SCAN02")>
+    <InlineData("CNSDL", 4, "SCAN03")>
+    Public Sub SignatureScanningStoresAClientsDepositorySignatureAndShowsItBack(column As String, actype As Integer, code As String)
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuScan", Any).GetValue(menu)
+        Dim sign = Picture("sign.png")
+        Dim output = CStr(Global_("gcLocalOutPutFolder"))
+        Dim scanned = If(column = "CCDSL", output & "\Sign\CDSL\BO\b143021.tif", output & "\Sign\NSDL\bo\SCAN03.tif")
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Try
+                IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(scanned.Replace("\", "/")))
+                IO.File.Delete(scanned)
+                LoginTests.Answering(Sub() button.PerformClick())
+                Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmScanSignature")
+                Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
+                Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
+                CType(Field(f, "rdgrptypeofrecord"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 1
+                Field(f, "leActype").EditValue = actype
+                handler("leActype_Validating", New System.ComponentModel.CancelEventArgs())
+                Quiet(Picking(Nothing, Sub() handler("btnRefresh_Click", EventArgs.Empty)))
+                grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", code)
+                Assert.True(grid.FocusedRowHandle >= 0)
+                grid.FocusedColumn = grid.Columns(column)
+                handler("repCheckSelection_CheckStateChanged", EventArgs.Empty)
+                If column = "CNSDL" Then
+                    Assert.StartsWith("Error Description : Invalid option select for scanning", Picking(sign, Sub() handler("btnScanSignature_Click", EventArgs.Empty)).Single())
+                    sign = IO.Path.Combine(IO.Path.GetDirectoryName(sign), "sign.tif")
+                    IO.File.WriteAllBytes(sign, BlankGroup4Tiff())
+                End If
+                Dim shown = Picking(sign, Sub() handler("btnScanSignature_Click", EventArgs.Empty))
+                Assert.Equal({"Signature Record Created", "Signature Stored Successfully"}, shown.Skip(shown.Count - 2))
+                Assert.Contains(IO.Path.GetFileName(scanned.Replace("\", "/")), ftp.Received)
+                If column = "CNSDL" Then
+                    Dim signatory = Stored("SELECT csigncategory || ',' || nreferenceno || ',' || csignatoryname FROM zensatro.tblnsdlauthsigndet WHERE ncommonclientnumber = 14303")
+                    Assert.Equal("First Holder,1,RAVI DESAI", CStr(signatory(0)))
+                End If
+
+                Dim row = grid.FocusedRowHandle
+                IO.File.Delete(output & "\image.bmp")
+                Quiet(Picking(Nothing, Sub() handler("grViewClient_RowCellClick", New DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), row, grid.Columns("CCLIENTCODE"), code))))
+                Assert.Equal(IO.File.ReadAllBytes(scanned), IO.File.ReadAllBytes(output & "\image.bmp"))
+                Dim view As Object = Field(f, "AxImgMain")
+                Assert.EndsWith("image.bmp", CStr(CallByName(view, "Image", CallType.Get)))
+                Assert.Equal(1, CInt(CallByName(view, "PageCount", CallType.Get)))
+            Finally
+                ReportsTests.Execute("DELETE FROM zensatro.tblcdslclsignature WHERE ncommonclientnumber = 14302")
+                ReportsTests.Execute("DELETE FROM zensatro.tblnsdlclsignature WHERE ncommonclientnumber = 14303")
+                ReportsTests.Execute("DELETE FROM zensatro.tblnsdlauthsigndet WHERE ncommonclientnumber = 14303")
+                ReportsTests.Execute("UPDATE zensatro.tblclmast SET ccdslsignscanned = 'N', cnsdlsignscanned = 'N' WHERE ncommonclientnumber IN (14302, 14303)")
+                For Each x In menu.MdiChildren
+                    x.Dispose()
+                Next
+                button.Enabled = True
+                IO.Directory.Delete(IO.Path.GetDirectoryName(sign), True)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>A blank 8 by 8 page in a CCITT Group 4 TIFF, as a scanner gives a black and white page: each row is
+    ''' one vertical-0 code (bit 1), then the end of the facsimile block.</summary>
+    Private Shared Function BlankGroup4Tiff() As Byte()
+        Dim tags = {({256, 3, 8}), ({257, 3, 8}), ({258, 3, 1}), ({259, 3, 4}), ({262, 3, 0}), ({266, 3, 1}), ({273, 4, 134}),
+                    ({277, 3, 1}), ({278, 3, 8}), ({279, 4, 4})}
+        Using m As New IO.MemoryStream(), w As New IO.BinaryWriter(m)
+            w.Write({CByte(&H49), CByte(&H49), CByte(42), CByte(0)})
+            w.Write(8UI)
+            w.Write(CUShort(tags.Length))
+            For Each t In tags
+                w.Write(CUShort(t(0))) : w.Write(CUShort(t(1))) : w.Write(1UI) : w.Write(CUInt(t(2)))
+            Next
+            w.Write(0UI)
+            w.Write({CByte(&HFF), CByte(0), CByte(&H10), CByte(1)})
+            Return m.ToArray()
+        End Using
+    End Function
+
     ''' <summary>Scan and import signature (L&amp;D): the LD tick picks a listed client and Import takes its signature from
     ''' the picture picked in the menu's file window, sends it by FTP and stores it (sp_clientcdslsign,
     ''' sp_storeldclsign), so the client's signature is marked scanned with the picture's bytes.</summary>
@@ -299,12 +393,9 @@ Public Class ScanTests
                 ' backslash path (a GDI+ error); the signature is stored by then.
                 Assert.Equal({"Signature Record Created", "Signature Stored Successfully"}, shown.Take(2))
                 Assert.Contains("14301.bmp", ftp.Received)
-                Dim g = Program.GetType("WindowsApplication1.generalmodule")
-                Dim stored = CType(Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Any).Invoke(Nothing,
-                    {"SELECT pscannedimage, cldsignscanned FROM zensatro.tblldclsignature s, zensatro.tblclmast m WHERE s.ncommonclientnumber = 14301 AND m.ncommonclientnumber = 14301",
-                     g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), ""}), DataTable).Rows.Cast(Of DataRow).Single()
-                Assert.Equal(IO.File.ReadAllBytes(sign), CType(stored(0), Byte()))
-                Assert.Equal("Y", CStr(stored(1)))
+                Dim kept = Stored("SELECT pscannedimage, cldsignscanned FROM zensatro.tblldclsignature s, zensatro.tblclmast m WHERE s.ncommonclientnumber = 14301 AND m.ncommonclientnumber = 14301")
+                Assert.Equal(IO.File.ReadAllBytes(sign), CType(kept(0), Byte()))
+                Assert.Equal("Y", CStr(kept(1)))
             Finally
                 ReportsTests.Execute("DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = 14301")
                 ReportsTests.Execute("UPDATE zensatro.tblclmast SET cldsignscanned = 'N' WHERE ncommonclientnumber = 14301")
