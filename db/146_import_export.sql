@@ -235,3 +235,100 @@ BEGIN
   GET DIAGNOSTICS k = ROW_COUNT;
   oresult := '99~' || k || ' Client(s) Imported';
 END $$;
+
+-- UTI files export (frmutiExportNorkom): each option's procedure writes its file into the folder the screen passes
+-- (gcOutputfolder, the database's utl_file_dir), under the name the screen then fetches from there by FTP; a line a
+-- client, its fields '|'-separated. Norkom lists the clients opened or modified in the dates given; the four TAW files
+-- (client master CBM, depository accounts CDP, contacts CLT, mobile and email MLC) list the default firm's clients of
+-- the dates given (all when none is given: the screen sends the dates' empty text for the entire period), by the
+-- date of their change when modified data is asked for. The screen takes no answer from them.
+CREATE FUNCTION zensatro.write_export_file(p_folder varchar, p_file varchar, p_lines text[]) RETURNS void
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+BEGIN
+  EXECUTE format('COPY (SELECT unnest(%L::text[])) TO %L', coalesce(p_lines, '{}'), rtrim(p_folder, '/') || '/' || p_file);
+END $$;
+CREATE FUNCTION zensatro.taw_file_name(p_kind varchar, p_batch varchar) RETURNS varchar LANGUAGE sql AS $$
+  SELECT p_kind || to_char(current_date, 'yyyymmdd') || '_'
+    || CASE WHEN length(trim(p_batch)) < 2 THEN lpad(trim(p_batch), 2, '0') ELSE trim(p_batch) END || '.Dat'
+$$;
+CREATE FUNCTION zensatro.taw_clients(p_firm varchar, p_start varchar, p_end varchar, p_modified varchar)
+RETURNS TABLE (n numeric, code varchar, firm varchar) LANGUAGE sql AS $$
+  SELECT m.ncommonclientnumber, coalesce(l.cowncode, m.cclientcode), l.cfirmnumber
+  FROM zensatro.tblclmast m JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = m.ncommonclientnumber
+  WHERE l.cfirmnumber = p_firm
+    AND (coalesce(trim(p_start), '') = '' OR CASE WHEN p_modified = '1' THEN coalesce(m.dmodifieddate, m.daccountopendon)
+          ELSE m.daccountopendon END::date BETWEEN to_date(p_start, 'dd/mm/yyyy') AND to_date(p_end, 'dd/mm/yyyy'))
+  ORDER BY 2
+$$;
+
+CREATE PROCEDURE zensatro.sp_ccmnorkomexpdata(idstartdate date, idenddate date, icfiledirectory varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcfile varchar := 'IN_SCSI_CUSTOMER_GNS_' || to_char(current_date - 1, 'yyyymmdd') || '.dat';
+  lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[m.cclientcode, m.cclientname, d.cpannumber, to_char(d.ddateofbirth, 'dd-mm-yyyy'),
+      d.cmobilenumber, d.cemailid, to_char(m.daccountopendon, 'dd-mm-yyyy')]::text[], '|', '') ORDER BY m.cclientcode) INTO lines
+  FROM zensatro.tblclmast m LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber
+  WHERE coalesce(m.dmodifieddate, m.daccountopendon)::date BETWEEN idstartdate AND idenddate
+     OR m.daccountopendon::date BETWEEN idstartdate AND idenddate;
+  PERFORM zensatro.write_export_file(icfiledirectory, lcfile, lines);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_tawcbmfilegen(icfirmnumber varchar, icfinancialyear varchar,
+    icfiledirectory varchar, icstartdate varchar, icenddate varchar, inmodified varchar, icloginname varchar,
+    lcbatchno varchar, inboth varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[c.code, m.cclientname, d.cpannumber, a.caccountdesc, to_char(m.daccountopendon, 'dd-mm-yyyy'),
+      m.cclientstatus]::text[], '|', '') ORDER BY c.code) INTO lines
+  FROM zensatro.taw_clients(icfirmnumber, icstartdate, icenddate, inmodified) c
+  JOIN zensatro.tblclmast m ON m.ncommonclientnumber = c.n
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = c.n
+  LEFT JOIN zensatro.tblaccounttype a ON a.naccounttype = m.naccounttype;
+  PERFORM zensatro.write_export_file(icfiledirectory, zensatro.taw_file_name('CBM', lcbatchno), lines);
+END $$;
+CREATE PROCEDURE zensatro.sp_tawcdpfilegen(icfirmnumber varchar, icfinancialyear varchar,
+    icfiledirectory varchar, icstartdate varchar, icenddate varchar, inmodified varchar, icloginname varchar,
+    lcbatchno varchar, inboth varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[c.code, b.cdpid, b.cbenificiaryaccount, b.cpoagiven]::text[], '|', '') ORDER BY c.code, b.cdpid) INTO lines
+  FROM zensatro.taw_clients(icfirmnumber, icstartdate, icenddate, inmodified) c
+  JOIN zensatro.tblldcldpbank b ON b.ncommonclientnumber = c.n AND b.cfirmnumber = c.firm
+  WHERE coalesce(b.cbenificiaryaccount, '') <> '';
+  PERFORM zensatro.write_export_file(icfiledirectory, zensatro.taw_file_name('CDP', lcbatchno), lines);
+END $$;
+CREATE PROCEDURE zensatro.sp_tawcltfilegen(icfirmnumber varchar, icfinancialyear varchar,
+    icfiledirectory varchar, icstartdate varchar, icenddate varchar, inmodified varchar, icloginname varchar,
+    lcbatchno varchar, inboth varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[c.code, d.cclientaddress1, d.cclientaddress2, d.cclientaddress3, d.cclientcity,
+      d.cclientstate, d.cclientpin, d.cclientcountry]::text[], '|', '') ORDER BY c.code) INTO lines
+  FROM zensatro.taw_clients(icfirmnumber, icstartdate, icenddate, inmodified) c
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = c.n;
+  PERFORM zensatro.write_export_file(icfiledirectory, zensatro.taw_file_name('Clt', lcbatchno), lines);
+END $$;
+CREATE PROCEDURE zensatro.sp_tawmlcfilegen(icfirmnumber varchar, icfinancialyear varchar,
+    icfiledirectory varchar, icstartdate varchar, icenddate varchar, inmodified varchar, icloginname varchar,
+    lcbatchno varchar, inboth varchar, inentiredate numeric)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[c.code, d.cmobilenumber, d.cemailid]::text[], '|', '') ORDER BY c.code) INTO lines
+  FROM zensatro.taw_clients(icfirmnumber, CASE WHEN inentiredate = 1 THEN '' ELSE icstartdate END, icenddate, '1') c
+  JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = c.n
+  WHERE coalesce(d.cmobilenumber, d.cemailid) IS NOT NULL;
+  PERFORM zensatro.write_export_file(icfiledirectory, zensatro.taw_file_name('MLC', lcbatchno), lines);
+END $$;
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
+(1470, 'NK1470', 'DEEPA KULKARNI', current_date, 1);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber, cmobilenumber, cemailid, cclientaddress1, cclientcity, cclientpin)
+VALUES (1470, 'ABCPK1470M', '9800001470', 'deepa@example.com', '12 MG ROAD', 'PUNE', '411001');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES (1470, 'HO', '1', 'NK1470');
+INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cdpid, cbenificiaryaccount, cpoagiven)
+VALUES (1470, '1', 'HO', '12345678', '1234567800001470', 'N');

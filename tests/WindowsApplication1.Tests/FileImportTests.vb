@@ -225,6 +225,41 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' UTI files export: Export runs the option's procedure, which writes its file from the clients into the database's
+    ''' file folder (SP_CCMNORKOMEXPDATA for Norkom over the dates given; SP_TAWCBMFILEGEN, SP_TAWCDPFILEGEN,
+    ''' SP_TAWCLTFILEGEN and SP_TAWMLCFILEGEN for Taw, the default firm's clients of the entire period, named by the batch
+    ''' number), and fetches each file by FTP into the folder the user picks.
+    ''' </summary>
+    <Theory>
+    <InlineData("Norkom", "IN_SCSI_CUSTOMER_GNS_{1}.dat", "NK1470|DEEPA KULKARNI|ABCPK1470M||9800001470|deepa@example.com|{2}")>
+    <InlineData("Taw", "CBM{0}_03.Dat", "NK1470|DEEPA KULKARNI|ABCPK1470M|Trading Client|{2}|", "CDP{0}_03.Dat", "NK1470|12345678|1234567800001470|N",
+                "Clt{0}_03.Dat", "NK1470|12 MG ROAD|||PUNE||411001|", "MLC{0}_03.Dat", "NK1470|9800001470|deepa@example.com")>
+    Public Sub UtiExportWritesTheOptionsFilesFromTheClients([option] As String, ParamArray fileAndLine As String())
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuExpUtiNorkom", "frmutiExportNorkom", shown)
+        Dim screen = opened.Screen
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "utiexport1470")).FullName
+        Dim named = Function(f As String) String.Format(f, Date.Today.ToString("yyyyMMdd"), Date.Today.AddDays(-1).ToString("yyyyMMdd"), Date.Today.ToString("dd-MM-yyyy"))
+        Try
+            Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbOption").EditValue = [option]
+            If [option] = "Norkom" Then Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = False
+            Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ntxtbatchno").Text = "3"
+            Using New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdExport").PerformClick(), file:=IO.Path.Combine(folder, named(fileAndLine(0))))
+            End Using
+            Assert.Equal("Do You Want To Export", shown(0))
+            For i = 0 To fileAndLine.Length - 1 Step 2
+                Dim fetched = IO.Path.Combine(folder, named(fileAndLine(i)))
+                Assert.Contains(shown, Function(text) text.EndsWith("Saved in " & fetched))
+                Assert.Contains(named(fileAndLine(i + 1)), IO.File.ReadAllLines(fetched))
+            Next
+        Finally
+            IO.Directory.Delete(folder, True)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
         Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
