@@ -332,3 +332,54 @@ VALUES (1470, 'ABCPK1470M', '9800001470', 'deepa@example.com', '12 MG ROAD', 'PU
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES (1470, 'HO', '1', 'NK1470');
 INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cdpid, cbenificiaryaccount, cpoagiven)
 VALUES (1470, '1', 'HO', '12345678', '1234567800001470', 'N');
+
+-- FATCA details export (frmFatcaDetailsExport): the screen sends by FTP its list of the ticked clients (client code~name~
+-- a line, '99~' last) into the folder it passes; Sp_Fatcafileldccm writes those of the firm their FATCA declaration into
+-- the file named (or, for the attorney/guardian option, the day's ExportFatcaPoaGurdianFile), a line a client, its
+-- fields '|'-separated, marks them exported (tblclmast.nfatcaexport) and lists the codes it can't export in
+-- tbltempfatcaerror, which the screen shows; the answer counts the records exported.
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS nfatcaexport numeric DEFAULT 0;
+CREATE TABLE zensatro.tbltempfatcaerror (cclientcode varchar(20), cerrordesc varchar(4000), cfirmnumber varchar(10),
+    cexchange varchar(20));
+CREATE PROCEDURE zensatro.sp_fatcafileldccm(OUT oresult varchar, icfirmnumber varchar, icfinancialyear varchar,
+    inclientselection numeric, icimportfile varchar, icfiledirectory varchar, icsecuritiesfile varchar,
+    inonlyunexported numeric, inentirebranch numeric, icbranchcode varchar, icstartclientcode varchar,
+    icendclientcode varchar, inignoreinactiveclient numeric, inonlymodified numeric, icfatcapogurdianfag varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  codes varchar[];
+  lines text[];
+BEGIN
+  DELETE FROM zensatro.tbltempfatcaerror;
+  SELECT array_agg(btrim(f[1])) INTO codes
+  FROM (SELECT string_to_array(array_to_string(l, ','), '~') AS f FROM zensatro.read_import_file(icfiledirectory, icimportfile) AS l) x
+  WHERE btrim(f[1]) NOT IN ('', '99');
+  SELECT array_agg(array_to_string(ARRAY[m.cclientcode, m.cclientname, d.cpannumber, f.ccountryofbirth, f.cplaceofbirth,
+      f.ctaxresidence1, f.ctaxpayidnumber1, f.cidtype1, f.cfatcacategory, f.csourceofwealth]::text[], '|', '') ORDER BY m.cclientcode)
+    INTO lines
+  FROM zensatro.tblclmast m
+  JOIN zensatro.tblccmclfatcadetails f ON f.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber
+  WHERE m.cclientcode = ANY (codes)
+    AND (icfatcapogurdianfag = 'Y' OR EXISTS (SELECT 1 FROM zensatro.tblldcldetails l
+         WHERE l.ncommonclientnumber = m.ncommonclientnumber AND l.cfirmnumber = icfirmnumber));
+  INSERT INTO zensatro.tbltempfatcaerror (cclientcode, cerrordesc, cfirmnumber, cexchange)
+  SELECT c, 'FATCA details not found', icfirmnumber, '' FROM unnest(codes) AS c
+  WHERE NOT EXISTS (SELECT 1 FROM unnest(lines) AS x WHERE split_part(x, '|', 1) = c);
+  PERFORM zensatro.write_export_file(icfiledirectory, CASE WHEN icfatcapogurdianfag = 'Y'
+      THEN 'ExportFatcaPoaGurdianFile.' || to_char(current_date, 'ddmmyyyy') || '.txt' ELSE icsecuritiesfile END, lines);
+  UPDATE zensatro.tblclmast SET nfatcaexport = 1 WHERE cclientcode IN (SELECT split_part(x, '|', 1) FROM unnest(lines) AS x);
+  oresult := '99' || coalesce(array_length(lines, 1), 0) || ' Records Exported';
+END $$;
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
+(1471, 'FT1471', 'SANJAY GUPTA', current_date, 1), (1472, 'FT1472', 'ALKA MISHRA', current_date, 1);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber) VALUES (1471, 'ABCPG1471N'), (1472, 'ABCPM1472P');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES
+(1471, 'HO', '1', 'FT1471'), (1472, 'HO', '1', 'FT1472');
+INSERT INTO zensatro.tblldclcontactinfo (ncommonclientnumber, cfirmnumber, cactiveclient) VALUES (1471, '1', 'Y'), (1472, '1', 'Y');
+INSERT INTO zensatro.tblldclcostinfo (ncommonclientnumber) VALUES (1471), (1472);
+INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (1471, '1', 'HO'), (1472, '1', 'HO');
+INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder) VALUES (1471, 1), (1472, 1);
+INSERT INTO zensatro.tblccmclfatcadetails (ncommonclientnumber, ccountryofbirth, cplaceofbirth, ctaxresidence1, ctaxpayidnumber1,
+    cidtype1, cfatcacategory, csourceofwealth) VALUES
+(1471, 'IN', 'DELHI', 'IN', 'ABCPG1471N', 'C', 'I', '01'), (1472, 'IN', 'AGRA', 'IN', 'ABCPM1472P', 'C', 'I', '02');

@@ -260,6 +260,43 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' FATCA details export: Refresh lists the firm's unexported clients with FATCA details; Export sends the ticked
+    ''' clients' list by FTP, Sp_Fatcafileldccm writes their FATCA declaration into the export file and marks them
+    ''' exported, and the file is fetched into the folder the user picks; the exported client is listed no more.
+    ''' </summary>
+    <Fact>
+    Public Sub FatcaExportWritesTheTickedClientsDeclaration()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuFATCAdetailsExp", "frmFatcaDetailsExport", shown)
+        Dim screen = opened.Screen
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "fatcaexport1471")).FullName
+        Try
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lefirm").EditValue = "1"
+            Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = True
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFatcaExport")
+            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client Code"))).ToList()
+            Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
+            Assert.Contains("FT1472", listed())
+            grid.SetRowCellValue(listed().IndexOf("FT1471"), "Select", 1D)
+            ' The export file is named by the time of the click (day, year, hour, second): click early in a second.
+            Do While Now.Millisecond > 300 : Threading.Thread.Sleep(50) : Loop
+            Dim fetched = IO.Path.Combine(folder, "FATCA_ExportClientList" & Now.ToString("ddyyyyhhss") & ".csv")
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Export").PerformClick(), file:=fetched)
+                Assert.Single(ftp.Received)
+            End Using
+            Assert.Equal({"Do You Want To Export", "1 Records Exported"}, shown.Take(2))
+            Assert.EndsWith("Saved in " & fetched, shown.Last())
+            Assert.Equal({"FT1471|SANJAY GUPTA|ABCPG1471N|IN|DELHI|IN|ABCPG1471N|C|I|01"}, IO.File.ReadAllLines(fetched))
+            Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
+            Assert.DoesNotContain("FT1471", listed())
+        Finally
+            IO.Directory.Delete(folder, True)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
         Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
