@@ -383,3 +383,74 @@ INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder) VALUES (1
 INSERT INTO zensatro.tblccmclfatcadetails (ncommonclientnumber, ccountryofbirth, cplaceofbirth, ctaxresidence1, ctaxpayidnumber1,
     cidtype1, cfatcacategory, csourceofwealth) VALUES
 (1471, 'IN', 'DELHI', 'IN', 'ABCPG1471N', 'C', 'I', '01'), (1472, 'IN', 'AGRA', 'IN', 'ABCPM1472P', 'C', 'I', '02');
+
+-- FATCA details export, XML option (the report and entity types chosen): the list the screen sends names each account
+-- holder (code~holder type~: the own code or BO id with '1Holder'..'3Holder', 'NSDLGuardian', 'CDSLGuardian' or '3poa');
+-- sp_exportfatcadetails writes them, with the FATCA declaration, into an XML file named after the list
+-- (FATCAReport<its stamp>.xml) and answers its name after a '$' for the screen to fetch.
+ALTER TABLE zensatro.tblccmkracldetails ADD COLUMN IF NOT EXISTS cacholdertypeflag varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccountryofresidenence varchar(4000), ADD COLUMN IF NOT EXISTS ctaxidentificationno varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctinissuingcountry varchar(4000);
+ALTER TABLE zensatro.tblcdslclguardian ADD COLUMN IF NOT EXISTS cguardianaddress1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardianaddress2 varchar(4000), ADD COLUMN IF NOT EXISTS cguardianaddress3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardiancity varchar(4000), ADD COLUMN IF NOT EXISTS cguardiancountry varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardianpincode varchar(4000), ADD COLUMN IF NOT EXISTS cguardianstate varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardiantelephoneno varchar(4000);
+ALTER TABLE zensatro.tblnsdlclguardian ADD COLUMN IF NOT EXISTS c1stguardiantelno varchar(4000),
+    ADD COLUMN IF NOT EXISTS cgiardianpincode varchar(4000), ADD COLUMN IF NOT EXISTS cguardianaddress1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardianaddress2 varchar(4000), ADD COLUMN IF NOT EXISTS cguardianaddress3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS n1stguardianmobileno numeric;
+ALTER TABLE zensatro.tblutispecific ADD COLUMN IF NOT EXISTS cpoaaddress1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoaaddress2 varchar(4000), ADD COLUMN IF NOT EXISTS cpoaaddress3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoacity varchar(4000), ADD COLUMN IF NOT EXISTS cpoacountry varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoamobile varchar(4000), ADD COLUMN IF NOT EXISTS cpoaname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoapan varchar(4000), ADD COLUMN IF NOT EXISTS cpoapincode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoastate varchar(4000);
+CREATE PROCEDURE zensatro.sp_exportfatcadetails(OUT oresult varchar, inclientselection numeric, icimportfile varchar,
+    icfiledirectory varchar, icsecuritiesfile varchar, icfromdate varchar, ictodate varchar, inselectall varchar,
+    icentitytype varchar, icreporttype varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcfile varchar := regexp_replace(icimportfile, '^FATCAClientList(.*)\.csv$', 'FATCAReport\1.xml');
+  doc xml;
+  n integer;
+BEGIN
+  DELETE FROM zensatro.tbltempfatcaerror;
+  DROP TABLE IF EXISTS fatca_listed;
+  CREATE TEMP TABLE fatca_listed ON COMMIT DROP AS
+  SELECT btrim(f[1]) AS code, btrim(f[2]) AS ctype
+  FROM (SELECT string_to_array(array_to_string(l, ','), '~') AS f FROM zensatro.read_import_file(icfiledirectory, icimportfile) AS l) x
+  WHERE btrim(f[1]) NOT IN ('', '99');
+  SELECT count(*), xmlelement(name "FATCA", xmlattributes(icreporttype AS "ReportType", icentitytype AS "EntityType"),
+      xmlagg(xmlelement(name "Account", xmlforest(a.code AS "ClientCode", a.ctype AS "HolderType",
+        CASE a.ctype WHEN 'NSDLGuardian' THEN ng.cguardianname WHEN 'CDSLGuardian' THEN cg.cguardianname
+          WHEN '3poa' THEN u.cpoaname ELSE m.cclientname END AS "Name",
+        CASE a.ctype WHEN 'CDSLGuardian' THEN cg.cguardianpannumber WHEN '3poa' THEN u.cpoapan
+          WHEN 'NSDLGuardian' THEN NULL ELSE d.cpannumber END AS "PAN",
+        f.ccountryofbirth AS "CountryOfBirth", f.cplaceofbirth AS "PlaceOfBirth", f.ctaxresidence1 AS "TaxResidence",
+        f.ctaxpayidnumber1 AS "TIN")) ORDER BY a.code, a.ctype))
+    INTO n, doc
+  FROM fatca_listed a
+  JOIN zensatro.tblclmast m ON m.ncommonclientnumber = (SELECT min(c.ncommonclientnumber) FROM zensatro.tblclmast c
+       LEFT JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = c.ncommonclientnumber
+       LEFT JOIN zensatro.tblcdslcldetails cd ON cd.ncommonclientnumber = c.ncommonclientnumber
+       LEFT JOIN zensatro.tblnsdlcldetails nd ON nd.ncommonclientnumber = c.ncommonclientnumber
+       WHERE a.code IN (l.cowncode, cd.cclientboid, nd.cclientboid))
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblccmclfatcadetails f ON f.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblnsdlclguardian ng ON ng.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblcdslclguardian cg ON cg.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblutispecific u ON u.ncommonclientnumber = m.ncommonclientnumber;
+  INSERT INTO zensatro.tbltempfatcaerror (cclientcode, cerrordesc, cfirmnumber, cexchange)
+  SELECT a.code, 'Client not found', '', '' FROM fatca_listed a
+  WHERE NOT EXISTS (SELECT 1 FROM zensatro.tblldcldetails l WHERE l.cowncode = a.code)
+    AND NOT EXISTS (SELECT 1 FROM zensatro.tblcdslcldetails c WHERE c.cclientboid = a.code)
+    AND NOT EXISTS (SELECT 1 FROM zensatro.tblnsdlcldetails c WHERE c.cclientboid = a.code);
+  PERFORM zensatro.write_export_file(icfiledirectory, lcfile, ARRAY['<?xml version="1.0" encoding="UTF-8"?>',
+      coalesce(doc::text, '<FATCA/>')]);
+  oresult := '99' || n || ' Records Exported$' || lcfile;
+END $$;
+UPDATE zensatro.tblccmkracldetails SET cacholdertypeflag = '02', centitycode = 'I' WHERE ncommonclientnumber IN (1471, 1472);
+INSERT INTO zensatro.tblutispecific (ncommonclientnumber, cpoaname, cpoapan) VALUES (1471, 'RAJESH GUPTA', 'ABCPG1473Q');
+INSERT INTO zensatro.tblccmclfatcapoagurdetails (ncommonclientnumber, ctype, ccountryofbirth, cplaceofbirth) VALUES
+(1471, 'P', 'IN', 'DELHI');

@@ -297,6 +297,46 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' FATCA details export, XML option: Refresh lists the account holders of the report and entity types chosen (the
+    ''' client and its attorney); Export sends the ticked holders by FTP, sp_exportfatcadetails writes them into its XML
+    ''' report and names it, and the report is fetched into the folder the user picks.
+    ''' </summary>
+    <Fact>
+    Public Sub FatcaXmlExportWritesTheTickedHoldersReport()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuFATCAdetailsExp", "frmFatcaDetailsExport", shown)
+        Dim screen = opened.Screen
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "fatcaxml1471")).FullName
+        Try
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lefirm").EditValue = "1"
+            Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = True
+            Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkFATCAxmlExport").Checked = True
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leReportType").EditValue = "02"
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leEntityType").EditValue = "I"
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFatcaExport")
+            Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
+            Dim rows = Enumerable.Range(0, grid.RowCount).Where(Function(r) CStr(grid.GetRowCellValue(r, "Client Code")) = "FT1471").ToList()
+            Assert.Equal({"1Holder", "3poa"}, rows.Select(Function(r) CStr(grid.GetRowCellValue(r, "CTYPE"))).ToArray())
+            rows.ForEach(Sub(r) grid.SetRowCellValue(r, "Select", 1D))
+            ' The report is named by the time of the click (day, year, hour, second): click early in a second.
+            Do While Now.Millisecond > 300 : Threading.Thread.Sleep(50) : Loop
+            Dim fetched = IO.Path.Combine(folder, "FATCAReport" & Now.ToString("ddyyyyhhss") & ".xml")
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Export").PerformClick(), file:=fetched)
+                Assert.Single(ftp.Received)
+            End Using
+            Assert.Equal({"Do You Want To Export", "2 Records Exported$" & IO.Path.GetFileName(fetched), "2 Records Exported"}, shown.Take(3))
+            Assert.EndsWith("Saved in " & fetched, shown.Last())
+            Dim report = XDocument.Load(fetched).Root
+            Assert.Equal("02", report.@ReportType)
+            Assert.Equal({"FT1471:1Holder:SANJAY GUPTA:ABCPG1471N", "FT1471:3poa:RAJESH GUPTA:ABCPG1473Q"}, report.<Account>.Select(Function(a) String.Join(":", a.<ClientCode>.Value, a.<HolderType>.Value, a.<Name>.Value, a.<PAN>.Value)).ToArray())
+        Finally
+            IO.Directory.Delete(folder, True)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
         Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
