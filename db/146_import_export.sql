@@ -325,6 +325,38 @@ BEGIN
   WHERE coalesce(d.cmobilenumber, d.cemailid) IS NOT NULL;
   PERFORM zensatro.write_export_file(icfiledirectory, zensatro.taw_file_name('MLC', lcbatchno), lines);
 END $$;
+-- Closure lists the firm's accounts closed in the dates given (AccountClosure.csv, ','-separated), Suspension its
+-- clients made inactive but not closed (CSS<date>_<batch number>.Dat), by the date of that change.
+CREATE PROCEDURE zensatro.sp_accclosurefile(icfirmnumber varchar, icfiledirectory varchar, icfromdate varchar, ictodate varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[coalesce(l.cowncode, m.cclientcode), m.cclientname, d.cpannumber,
+      to_char(c.ddateofclosure, 'dd-mm-yyyy')]::text[], ',', '') ORDER BY m.cclientcode) INTO lines
+  FROM zensatro.tblldclcontactinfo c
+  JOIN zensatro.tblclmast m ON m.ncommonclientnumber = c.ncommonclientnumber
+  JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = c.ncommonclientnumber AND l.cfirmnumber = c.cfirmnumber
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = c.ncommonclientnumber
+  WHERE c.cfirmnumber = icfirmnumber AND c.ddateofclosure IS NOT NULL
+    AND (coalesce(trim(icfromdate), '') = '' OR c.ddateofclosure::date BETWEEN to_date(icfromdate, 'dd/mm/yyyy') AND to_date(ictodate, 'dd/mm/yyyy'));
+  PERFORM zensatro.write_export_file(icfiledirectory, 'AccountClosure.csv', lines);
+END $$;
+CREATE PROCEDURE zensatro.sp_clientsuspension(icfirmnumber varchar, icfiledirectory varchar, icstartdate varchar, icenddate varchar,
+    lcbatchno varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[coalesce(l.cowncode, m.cclientcode), m.cclientname, d.cpannumber]::text[], '|', '')
+      ORDER BY m.cclientcode) INTO lines
+  FROM zensatro.tblldclcontactinfo c
+  JOIN zensatro.tblclmast m ON m.ncommonclientnumber = c.ncommonclientnumber
+  JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = c.ncommonclientnumber AND l.cfirmnumber = c.cfirmnumber
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = c.ncommonclientnumber
+  WHERE c.cfirmnumber = icfirmnumber AND c.cactiveclient = 'N' AND c.ddateofclosure IS NULL
+    AND (coalesce(trim(icstartdate), '') = '' OR coalesce(m.dmodifieddate, m.daccountopendon)::date
+         BETWEEN to_date(icstartdate, 'dd/mm/yyyy') AND to_date(icenddate, 'dd/mm/yyyy'));
+  PERFORM zensatro.write_export_file(icfiledirectory, 'CSS' || to_char(current_date, 'yyyymmdd') || '_' || trim(lcbatchno) || '.Dat', lines);
+END $$;
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
 (1470, 'NK1470', 'DEEPA KULKARNI', current_date, 1);
 INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber, cmobilenumber, cemailid, cclientaddress1, cclientcity, cclientpin)
@@ -332,6 +364,13 @@ VALUES (1470, 'ABCPK1470M', '9800001470', 'deepa@example.com', '12 MG ROAD', 'PU
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES (1470, 'HO', '1', 'NK1470');
 INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cdpid, cbenificiaryaccount, cpoagiven)
 VALUES (1470, '1', 'HO', '12345678', '1234567800001470', 'N');
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
+(1473, 'CL1473', 'GOPAL VERMA', current_date, 1), (1474, 'SU1474', 'NISHA REDDY', current_date, 1);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber) VALUES (1473, 'ABCPV1473R'), (1474, 'ABCPR1474S');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES
+(1473, 'HO', '1', 'CL1473'), (1474, 'HO', '1', 'SU1474');
+INSERT INTO zensatro.tblldclcontactinfo (ncommonclientnumber, cfirmnumber, cactiveclient, ddateofclosure) VALUES
+(1473, '1', 'N', current_date), (1474, '1', 'N', NULL);
 
 -- FATCA details export (frmFatcaDetailsExport): the screen sends by FTP its list of the ticked clients (client code~name~
 -- a line, '99~' last) into the folder it passes; Sp_Fatcafileldccm writes those of the firm their FATCA declaration into

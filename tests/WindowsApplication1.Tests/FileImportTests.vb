@@ -229,12 +229,15 @@ Public Class FileImportTests
     ''' UTI files export: Export runs the option's procedure, which writes its file from the clients into the database's
     ''' file folder (SP_CCMNORKOMEXPDATA for Norkom over the dates given; SP_TAWCBMFILEGEN, SP_TAWCDPFILEGEN,
     ''' SP_TAWCLTFILEGEN and SP_TAWMLCFILEGEN for Taw, the default firm's clients of the entire period, named by the batch
-    ''' number), and fetches each file by FTP into the folder the user picks.
+    ''' number; SP_ACCCLOSUREFILE its closed accounts; SP_CLIENTSUSPENSION its inactive clients), and fetches each file
+    ''' by FTP into the folder the user picks.
     ''' </summary>
     <Theory>
     <InlineData("Norkom", "IN_SCSI_CUSTOMER_GNS_{1}.dat", "NK1470|DEEPA KULKARNI|ABCPK1470M||9800001470|deepa@example.com|{2}")>
     <InlineData("Taw", "CBM{0}_03.Dat", "NK1470|DEEPA KULKARNI|ABCPK1470M|Trading Client|{2}|", "CDP{0}_03.Dat", "NK1470|12345678|1234567800001470|N",
                 "Clt{0}_03.Dat", "NK1470|12 MG ROAD|||PUNE||411001|", "MLC{0}_03.Dat", "NK1470|9800001470|deepa@example.com")>
+    <InlineData("Closure", "AccountClosure.csv", "CL1473,GOPAL VERMA,ABCPV1473R,{2}")>
+    <InlineData("Suspension", "CSS{0}_3.Dat", "SU1474|NISHA REDDY|ABCPR1474S")>
     Public Sub UtiExportWritesTheOptionsFilesFromTheClients([option] As String, ParamArray fileAndLine As String())
         Dim shown As List(Of String) = Nothing
         Dim opened = OpenFromMenu("mnuExpUtiNorkom", "frmutiExportNorkom", shown)
