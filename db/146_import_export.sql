@@ -373,7 +373,7 @@ INSERT INTO zensatro.tblldclcontactinfo (ncommonclientnumber, cfirmnumber, cacti
 (1473, '1', 'N', current_date), (1474, '1', 'N', NULL);
 
 -- FATCA details export (frmFatcaDetailsExport): the screen sends by FTP its list of the ticked clients (client code~name~
--- a line, '99~' last) into the folder it passes; Sp_Fatcafileldccm writes those of the firm their FATCA declaration into
+-- a line, '99~' last) into the folder it passes; Sp_Fatcafileldccm writes the FATCA declaration of those of the firm into
 -- the file named (or, for the attorney/guardian option, the day's ExportFatcaPoaGurdianFile), a line a client, its
 -- fields '|'-separated, marks them exported (tblclmast.nfatcaexport) and lists the codes it can't export in
 -- tbltempfatcaerror, which the screen shows; the answer counts the records exported.
