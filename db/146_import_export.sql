@@ -235,3 +235,261 @@ BEGIN
   GET DIAGNOSTICS k = ROW_COUNT;
   oresult := '99~' || k || ' Client(s) Imported';
 END $$;
+
+-- UTI files export (frmutiExportNorkom): each option's procedure writes its file into the folder the screen passes
+-- (gcOutputfolder, the database's utl_file_dir), under the name the screen then fetches from there by FTP; a line a
+-- client, its fields '|'-separated. Norkom lists the clients opened or modified in the dates given; the four TAW files
+-- (client master CBM, depository accounts CDP, contacts CLT, mobile and email MLC) list the default firm's clients of
+-- the dates given (all when none is given: the screen sends the dates' empty text for the entire period), by the
+-- date of their change when modified data is asked for. The screen takes no answer from them.
+CREATE FUNCTION zensatro.write_export_file(p_folder varchar, p_file varchar, p_lines text[]) RETURNS void
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+BEGIN
+  EXECUTE format('COPY (SELECT unnest(%L::text[])) TO %L', coalesce(p_lines, '{}'), rtrim(p_folder, '/') || '/' || p_file);
+END $$;
+CREATE FUNCTION zensatro.taw_file_name(p_kind varchar, p_batch varchar) RETURNS varchar LANGUAGE sql AS $$
+  SELECT p_kind || to_char(current_date, 'yyyymmdd') || '_'
+    || CASE WHEN length(trim(p_batch)) < 2 THEN lpad(trim(p_batch), 2, '0') ELSE trim(p_batch) END || '.Dat'
+$$;
+CREATE FUNCTION zensatro.taw_clients(p_firm varchar, p_start varchar, p_end varchar, p_modified varchar)
+RETURNS TABLE (n numeric, code varchar, firm varchar) LANGUAGE sql AS $$
+  SELECT m.ncommonclientnumber, coalesce(l.cowncode, m.cclientcode), l.cfirmnumber
+  FROM zensatro.tblclmast m JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = m.ncommonclientnumber
+  WHERE l.cfirmnumber = p_firm
+    AND (coalesce(trim(p_start), '') = '' OR CASE WHEN p_modified = '1' THEN coalesce(m.dmodifieddate, m.daccountopendon)
+          ELSE m.daccountopendon END::date BETWEEN to_date(p_start, 'dd/mm/yyyy') AND to_date(p_end, 'dd/mm/yyyy'))
+  ORDER BY 2
+$$;
+
+CREATE PROCEDURE zensatro.sp_ccmnorkomexpdata(idstartdate date, idenddate date, icfiledirectory varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcfile varchar := 'IN_SCSI_CUSTOMER_GNS_' || to_char(current_date - 1, 'yyyymmdd') || '.dat';
+  lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[m.cclientcode, m.cclientname, d.cpannumber, to_char(d.ddateofbirth, 'dd-mm-yyyy'),
+      d.cmobilenumber, d.cemailid, to_char(m.daccountopendon, 'dd-mm-yyyy')]::text[], '|', '') ORDER BY m.cclientcode) INTO lines
+  FROM zensatro.tblclmast m LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber
+  WHERE coalesce(m.dmodifieddate, m.daccountopendon)::date BETWEEN idstartdate AND idenddate
+     OR m.daccountopendon::date BETWEEN idstartdate AND idenddate;
+  PERFORM zensatro.write_export_file(icfiledirectory, lcfile, lines);
+END $$;
+
+CREATE PROCEDURE zensatro.sp_tawcbmfilegen(icfirmnumber varchar, icfinancialyear varchar,
+    icfiledirectory varchar, icstartdate varchar, icenddate varchar, inmodified varchar, icloginname varchar,
+    lcbatchno varchar, inboth varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[c.code, m.cclientname, d.cpannumber, a.caccountdesc, to_char(m.daccountopendon, 'dd-mm-yyyy'),
+      m.cclientstatus]::text[], '|', '') ORDER BY c.code) INTO lines
+  FROM zensatro.taw_clients(icfirmnumber, icstartdate, icenddate, inmodified) c
+  JOIN zensatro.tblclmast m ON m.ncommonclientnumber = c.n
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = c.n
+  LEFT JOIN zensatro.tblaccounttype a ON a.naccounttype = m.naccounttype;
+  PERFORM zensatro.write_export_file(icfiledirectory, zensatro.taw_file_name('CBM', lcbatchno), lines);
+END $$;
+CREATE PROCEDURE zensatro.sp_tawcdpfilegen(icfirmnumber varchar, icfinancialyear varchar,
+    icfiledirectory varchar, icstartdate varchar, icenddate varchar, inmodified varchar, icloginname varchar,
+    lcbatchno varchar, inboth varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[c.code, b.cdpid, b.cbenificiaryaccount, b.cpoagiven]::text[], '|', '') ORDER BY c.code, b.cdpid) INTO lines
+  FROM zensatro.taw_clients(icfirmnumber, icstartdate, icenddate, inmodified) c
+  JOIN zensatro.tblldcldpbank b ON b.ncommonclientnumber = c.n AND b.cfirmnumber = c.firm
+  WHERE coalesce(b.cbenificiaryaccount, '') <> '';
+  PERFORM zensatro.write_export_file(icfiledirectory, zensatro.taw_file_name('CDP', lcbatchno), lines);
+END $$;
+CREATE PROCEDURE zensatro.sp_tawcltfilegen(icfirmnumber varchar, icfinancialyear varchar,
+    icfiledirectory varchar, icstartdate varchar, icenddate varchar, inmodified varchar, icloginname varchar,
+    lcbatchno varchar, inboth varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[c.code, d.cclientaddress1, d.cclientaddress2, d.cclientaddress3, d.cclientcity,
+      d.cclientstate, d.cclientpin, d.cclientcountry]::text[], '|', '') ORDER BY c.code) INTO lines
+  FROM zensatro.taw_clients(icfirmnumber, icstartdate, icenddate, inmodified) c
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = c.n;
+  PERFORM zensatro.write_export_file(icfiledirectory, zensatro.taw_file_name('Clt', lcbatchno), lines);
+END $$;
+CREATE PROCEDURE zensatro.sp_tawmlcfilegen(icfirmnumber varchar, icfinancialyear varchar,
+    icfiledirectory varchar, icstartdate varchar, icenddate varchar, inmodified varchar, icloginname varchar,
+    lcbatchno varchar, inboth varchar, inentiredate numeric)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[c.code, d.cmobilenumber, d.cemailid]::text[], '|', '') ORDER BY c.code) INTO lines
+  FROM zensatro.taw_clients(icfirmnumber, CASE WHEN inentiredate = 1 THEN '' ELSE icstartdate END, icenddate, '1') c
+  JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = c.n
+  WHERE coalesce(d.cmobilenumber, d.cemailid) IS NOT NULL;
+  PERFORM zensatro.write_export_file(icfiledirectory, zensatro.taw_file_name('MLC', lcbatchno), lines);
+END $$;
+-- Closure lists the firm's accounts closed in the dates given (AccountClosure.csv, ','-separated), Suspension its
+-- clients made inactive but not closed (CSS<date>_<batch number>.Dat), by the date of that change.
+CREATE PROCEDURE zensatro.sp_accclosurefile(icfirmnumber varchar, icfiledirectory varchar, icfromdate varchar, ictodate varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[coalesce(l.cowncode, m.cclientcode), m.cclientname, d.cpannumber,
+      to_char(c.ddateofclosure, 'dd-mm-yyyy')]::text[], ',', '') ORDER BY m.cclientcode) INTO lines
+  FROM zensatro.tblldclcontactinfo c
+  JOIN zensatro.tblclmast m ON m.ncommonclientnumber = c.ncommonclientnumber
+  JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = c.ncommonclientnumber AND l.cfirmnumber = c.cfirmnumber
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = c.ncommonclientnumber
+  WHERE c.cfirmnumber = icfirmnumber AND c.ddateofclosure IS NOT NULL
+    AND (coalesce(trim(icfromdate), '') = '' OR c.ddateofclosure::date BETWEEN to_date(icfromdate, 'dd/mm/yyyy') AND to_date(ictodate, 'dd/mm/yyyy'));
+  PERFORM zensatro.write_export_file(icfiledirectory, 'AccountClosure.csv', lines);
+END $$;
+CREATE PROCEDURE zensatro.sp_clientsuspension(icfirmnumber varchar, icfiledirectory varchar, icstartdate varchar, icenddate varchar,
+    lcbatchno varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE lines text[];
+BEGIN
+  SELECT array_agg(array_to_string(ARRAY[coalesce(l.cowncode, m.cclientcode), m.cclientname, d.cpannumber]::text[], '|', '')
+      ORDER BY m.cclientcode) INTO lines
+  FROM zensatro.tblldclcontactinfo c
+  JOIN zensatro.tblclmast m ON m.ncommonclientnumber = c.ncommonclientnumber
+  JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = c.ncommonclientnumber AND l.cfirmnumber = c.cfirmnumber
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = c.ncommonclientnumber
+  WHERE c.cfirmnumber = icfirmnumber AND c.cactiveclient = 'N' AND c.ddateofclosure IS NULL
+    AND (coalesce(trim(icstartdate), '') = '' OR coalesce(m.dmodifieddate, m.daccountopendon)::date
+         BETWEEN to_date(icstartdate, 'dd/mm/yyyy') AND to_date(icenddate, 'dd/mm/yyyy'));
+  PERFORM zensatro.write_export_file(icfiledirectory, 'CSS' || to_char(current_date, 'yyyymmdd') || '_' || trim(lcbatchno) || '.Dat', lines);
+END $$;
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
+(1470, 'NK1470', 'DEEPA KULKARNI', current_date, 1);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber, cmobilenumber, cemailid, cclientaddress1, cclientcity, cclientpin)
+VALUES (1470, 'ABCPK1470M', '9800001470', 'deepa@example.com', '12 MG ROAD', 'PUNE', '411001');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES (1470, 'HO', '1', 'NK1470');
+INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cdpid, cbenificiaryaccount, cpoagiven)
+VALUES (1470, '1', 'HO', '12345678', '1234567800001470', 'N');
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
+(1473, 'CL1473', 'GOPAL VERMA', current_date, 1), (1474, 'SU1474', 'NISHA REDDY', current_date, 1);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber) VALUES (1473, 'ABCPV1473R'), (1474, 'ABCPR1474S');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES
+(1473, 'HO', '1', 'CL1473'), (1474, 'HO', '1', 'SU1474');
+INSERT INTO zensatro.tblldclcontactinfo (ncommonclientnumber, cfirmnumber, cactiveclient, ddateofclosure) VALUES
+(1473, '1', 'N', current_date), (1474, '1', 'N', NULL);
+
+-- FATCA details export (frmFatcaDetailsExport): the screen sends by FTP its list of the ticked clients (client code~name~
+-- a line, '99~' last) into the folder it passes; Sp_Fatcafileldccm writes the FATCA declaration of those of the firm into
+-- the file named (or, for the attorney/guardian option, the day's ExportFatcaPoaGurdianFile), a line a client, its
+-- fields '|'-separated, marks them exported (tblclmast.nfatcaexport) and lists the codes it can't export in
+-- tbltempfatcaerror, which the screen shows; the answer counts the records exported.
+ALTER TABLE zensatro.tblclmast ADD COLUMN IF NOT EXISTS nfatcaexport numeric DEFAULT 0;
+CREATE TABLE zensatro.tbltempfatcaerror (cclientcode varchar(20), cerrordesc varchar(4000), cfirmnumber varchar(10),
+    cexchange varchar(20));
+CREATE PROCEDURE zensatro.sp_fatcafileldccm(OUT oresult varchar, icfirmnumber varchar, icfinancialyear varchar,
+    inclientselection numeric, icimportfile varchar, icfiledirectory varchar, icsecuritiesfile varchar,
+    inonlyunexported numeric, inentirebranch numeric, icbranchcode varchar, icstartclientcode varchar,
+    icendclientcode varchar, inignoreinactiveclient numeric, inonlymodified numeric, icfatcapogurdianfag varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  codes varchar[];
+  lines text[];
+BEGIN
+  DELETE FROM zensatro.tbltempfatcaerror;
+  SELECT array_agg(btrim(f[1])) INTO codes
+  FROM (SELECT string_to_array(array_to_string(l, ','), '~') AS f FROM zensatro.read_import_file(icfiledirectory, icimportfile) AS l) x
+  WHERE btrim(f[1]) NOT IN ('', '99');
+  SELECT array_agg(array_to_string(ARRAY[m.cclientcode, m.cclientname, d.cpannumber, f.ccountryofbirth, f.cplaceofbirth,
+      f.ctaxresidence1, f.ctaxpayidnumber1, f.cidtype1, f.cfatcacategory, f.csourceofwealth]::text[], '|', '') ORDER BY m.cclientcode)
+    INTO lines
+  FROM zensatro.tblclmast m
+  JOIN zensatro.tblccmclfatcadetails f ON f.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber
+  WHERE m.cclientcode = ANY (codes)
+    AND (icfatcapogurdianfag = 'Y' OR EXISTS (SELECT 1 FROM zensatro.tblldcldetails l
+         WHERE l.ncommonclientnumber = m.ncommonclientnumber AND l.cfirmnumber = icfirmnumber));
+  INSERT INTO zensatro.tbltempfatcaerror (cclientcode, cerrordesc, cfirmnumber, cexchange)
+  SELECT c, 'FATCA details not found', icfirmnumber, '' FROM unnest(codes) AS c
+  WHERE NOT EXISTS (SELECT 1 FROM unnest(lines) AS x WHERE split_part(x, '|', 1) = c);
+  PERFORM zensatro.write_export_file(icfiledirectory, CASE WHEN icfatcapogurdianfag = 'Y'
+      THEN 'ExportFatcaPoaGurdianFile.' || to_char(current_date, 'ddmmyyyy') || '.txt' ELSE icsecuritiesfile END, lines);
+  UPDATE zensatro.tblclmast SET nfatcaexport = 1 WHERE cclientcode IN (SELECT split_part(x, '|', 1) FROM unnest(lines) AS x);
+  oresult := '99' || coalesce(array_length(lines, 1), 0) || ' Records Exported';
+END $$;
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
+(1471, 'FT1471', 'SANJAY GUPTA', current_date, 1), (1472, 'FT1472', 'ALKA MISHRA', current_date, 1);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber) VALUES (1471, 'ABCPG1471N'), (1472, 'ABCPM1472P');
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES
+(1471, 'HO', '1', 'FT1471'), (1472, 'HO', '1', 'FT1472');
+INSERT INTO zensatro.tblldclcontactinfo (ncommonclientnumber, cfirmnumber, cactiveclient) VALUES (1471, '1', 'Y'), (1472, '1', 'Y');
+INSERT INTO zensatro.tblldclcostinfo (ncommonclientnumber) VALUES (1471), (1472);
+INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (1471, '1', 'HO'), (1472, '1', 'HO');
+INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder) VALUES (1471, 1), (1472, 1);
+INSERT INTO zensatro.tblccmclfatcadetails (ncommonclientnumber, ccountryofbirth, cplaceofbirth, ctaxresidence1, ctaxpayidnumber1,
+    cidtype1, cfatcacategory, csourceofwealth) VALUES
+(1471, 'IN', 'DELHI', 'IN', 'ABCPG1471N', 'C', 'I', '01'), (1472, 'IN', 'AGRA', 'IN', 'ABCPM1472P', 'C', 'I', '02');
+
+-- FATCA details export, XML option (the report and entity types chosen): the list the screen sends names each account
+-- holder (code~holder type~: the own code or BO id with '1Holder'..'3Holder', 'NSDLGuardian', 'CDSLGuardian' or '3poa');
+-- sp_exportfatcadetails writes them, with the FATCA declaration, into an XML file named after the list
+-- (FATCAReport<its stamp>.xml) and answers its name after a '$' for the screen to fetch.
+ALTER TABLE zensatro.tblccmkracldetails ADD COLUMN IF NOT EXISTS cacholdertypeflag varchar(4000),
+    ADD COLUMN IF NOT EXISTS ccountryofresidenence varchar(4000), ADD COLUMN IF NOT EXISTS ctaxidentificationno varchar(4000),
+    ADD COLUMN IF NOT EXISTS ctinissuingcountry varchar(4000);
+ALTER TABLE zensatro.tblcdslclguardian ADD COLUMN IF NOT EXISTS cguardianaddress1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardianaddress2 varchar(4000), ADD COLUMN IF NOT EXISTS cguardianaddress3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardiancity varchar(4000), ADD COLUMN IF NOT EXISTS cguardiancountry varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardianpincode varchar(4000), ADD COLUMN IF NOT EXISTS cguardianstate varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardiantelephoneno varchar(4000);
+ALTER TABLE zensatro.tblnsdlclguardian ADD COLUMN IF NOT EXISTS c1stguardiantelno varchar(4000),
+    ADD COLUMN IF NOT EXISTS cgiardianpincode varchar(4000), ADD COLUMN IF NOT EXISTS cguardianaddress1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cguardianaddress2 varchar(4000), ADD COLUMN IF NOT EXISTS cguardianaddress3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS n1stguardianmobileno numeric;
+ALTER TABLE zensatro.tblutispecific ADD COLUMN IF NOT EXISTS cpoaaddress1 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoaaddress2 varchar(4000), ADD COLUMN IF NOT EXISTS cpoaaddress3 varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoacity varchar(4000), ADD COLUMN IF NOT EXISTS cpoacountry varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoamobile varchar(4000), ADD COLUMN IF NOT EXISTS cpoaname varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoapan varchar(4000), ADD COLUMN IF NOT EXISTS cpoapincode varchar(4000),
+    ADD COLUMN IF NOT EXISTS cpoastate varchar(4000);
+CREATE PROCEDURE zensatro.sp_exportfatcadetails(OUT oresult varchar, inclientselection numeric, icimportfile varchar,
+    icfiledirectory varchar, icsecuritiesfile varchar, icfromdate varchar, ictodate varchar, inselectall varchar,
+    icentitytype varchar, icreporttype varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE
+  lcfile varchar := regexp_replace(icimportfile, '^FATCAClientList(.*)\.csv$', 'FATCAReport\1.xml');
+  doc xml;
+  n integer;
+BEGIN
+  DELETE FROM zensatro.tbltempfatcaerror;
+  DROP TABLE IF EXISTS fatca_listed;
+  CREATE TEMP TABLE fatca_listed ON COMMIT DROP AS
+  SELECT btrim(f[1]) AS code, btrim(f[2]) AS ctype
+  FROM (SELECT string_to_array(array_to_string(l, ','), '~') AS f FROM zensatro.read_import_file(icfiledirectory, icimportfile) AS l) x
+  WHERE btrim(f[1]) NOT IN ('', '99');
+  SELECT count(*), xmlelement(name "FATCA", xmlattributes(icreporttype AS "ReportType", icentitytype AS "EntityType"),
+      xmlagg(xmlelement(name "Account", xmlforest(a.code AS "ClientCode", a.ctype AS "HolderType",
+        CASE a.ctype WHEN 'NSDLGuardian' THEN ng.cguardianname WHEN 'CDSLGuardian' THEN cg.cguardianname
+          WHEN '3poa' THEN u.cpoaname ELSE m.cclientname END AS "Name",
+        CASE a.ctype WHEN 'CDSLGuardian' THEN cg.cguardianpannumber WHEN '3poa' THEN u.cpoapan
+          WHEN 'NSDLGuardian' THEN NULL ELSE d.cpannumber END AS "PAN",
+        f.ccountryofbirth AS "CountryOfBirth", f.cplaceofbirth AS "PlaceOfBirth", f.ctaxresidence1 AS "TaxResidence",
+        f.ctaxpayidnumber1 AS "TIN")) ORDER BY a.code, a.ctype))
+    INTO n, doc
+  FROM fatca_listed a
+  JOIN zensatro.tblclmast m ON m.ncommonclientnumber = (SELECT min(c.ncommonclientnumber) FROM zensatro.tblclmast c
+       LEFT JOIN zensatro.tblldcldetails l ON l.ncommonclientnumber = c.ncommonclientnumber
+       LEFT JOIN zensatro.tblcdslcldetails cd ON cd.ncommonclientnumber = c.ncommonclientnumber
+       LEFT JOIN zensatro.tblnsdlcldetails nd ON nd.ncommonclientnumber = c.ncommonclientnumber
+       WHERE a.code IN (l.cowncode, cd.cclientboid, nd.cclientboid))
+  LEFT JOIN zensatro.tblcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblccmclfatcadetails f ON f.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblnsdlclguardian ng ON ng.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblcdslclguardian cg ON cg.ncommonclientnumber = m.ncommonclientnumber
+  LEFT JOIN zensatro.tblutispecific u ON u.ncommonclientnumber = m.ncommonclientnumber;
+  INSERT INTO zensatro.tbltempfatcaerror (cclientcode, cerrordesc, cfirmnumber, cexchange)
+  SELECT a.code, 'Client not found', '', '' FROM fatca_listed a
+  WHERE NOT EXISTS (SELECT 1 FROM zensatro.tblldcldetails l WHERE l.cowncode = a.code)
+    AND NOT EXISTS (SELECT 1 FROM zensatro.tblcdslcldetails c WHERE c.cclientboid = a.code)
+    AND NOT EXISTS (SELECT 1 FROM zensatro.tblnsdlcldetails c WHERE c.cclientboid = a.code);
+  PERFORM zensatro.write_export_file(icfiledirectory, lcfile, ARRAY['<?xml version="1.0" encoding="UTF-8"?>',
+      coalesce(doc::text, '<FATCA/>')]);
+  oresult := '99' || n || ' Records Exported$' || lcfile;
+END $$;
+UPDATE zensatro.tblccmkracldetails SET cacholdertypeflag = '02', centitycode = 'I' WHERE ncommonclientnumber IN (1471, 1472);
+INSERT INTO zensatro.tblutispecific (ncommonclientnumber, cpoaname, cpoapan) VALUES (1471, 'RAJESH GUPTA', 'ABCPG1473Q');
+INSERT INTO zensatro.tblccmclfatcapoagurdetails (ncommonclientnumber, ctype, ccountryofbirth, cplaceofbirth) VALUES
+(1471, 'P', 'IN', 'DELHI');

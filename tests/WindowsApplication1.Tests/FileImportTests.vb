@@ -225,6 +225,121 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' UTI files export: Export runs the option's procedure, which writes its file from the clients into the database's
+    ''' file folder (SP_CCMNORKOMEXPDATA for Norkom over the dates given; SP_TAWCBMFILEGEN, SP_TAWCDPFILEGEN,
+    ''' SP_TAWCLTFILEGEN and SP_TAWMLCFILEGEN for Taw, the default firm's clients of the entire period, named by the batch
+    ''' number; SP_ACCCLOSUREFILE its closed accounts; SP_CLIENTSUSPENSION its inactive clients), and fetches each file
+    ''' by FTP into the folder the user picks.
+    ''' </summary>
+    <Theory>
+    <InlineData("Norkom", "IN_SCSI_CUSTOMER_GNS_{1}.dat", "NK1470|DEEPA KULKARNI|ABCPK1470M||9800001470|deepa@example.com|{2}")>
+    <InlineData("Taw", "CBM{0}_03.Dat", "NK1470|DEEPA KULKARNI|ABCPK1470M|Trading Client|{2}|", "CDP{0}_03.Dat", "NK1470|12345678|1234567800001470|N",
+                "Clt{0}_03.Dat", "NK1470|12 MG ROAD|||PUNE||411001|", "MLC{0}_03.Dat", "NK1470|9800001470|deepa@example.com")>
+    <InlineData("Closure", "AccountClosure.csv", "CL1473,GOPAL VERMA,ABCPV1473R,{2}")>
+    <InlineData("Suspension", "CSS{0}_3.Dat", "SU1474|NISHA REDDY|ABCPR1474S")>
+    Public Sub UtiExportWritesTheOptionsFilesFromTheClients([option] As String, ParamArray fileAndLine As String())
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuExpUtiNorkom", "frmutiExportNorkom", shown)
+        Dim screen = opened.Screen
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "utiexport1470")).FullName
+        Dim named = Function(f As String) String.Format(f, Date.Today.ToString("yyyyMMdd"), Date.Today.AddDays(-1).ToString("yyyyMMdd"), Date.Today.ToString("dd-MM-yyyy"))
+        Try
+            Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbOption").EditValue = [option]
+            If [option] = "Norkom" Then Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = False
+            Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ntxtbatchno").Text = "3"
+            Using New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdExport").PerformClick(), file:=IO.Path.Combine(folder, named(fileAndLine(0))))
+            End Using
+            Assert.Equal("Do You Want To Export", shown(0))
+            For i = 0 To fileAndLine.Length - 1 Step 2
+                Dim fetched = IO.Path.Combine(folder, named(fileAndLine(i)))
+                Assert.Contains(shown, Function(text) text.EndsWith("Saved in " & fetched))
+                Assert.Contains(named(fileAndLine(i + 1)), IO.File.ReadAllLines(fetched))
+            Next
+        Finally
+            IO.Directory.Delete(folder, True)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' FATCA details export: Refresh lists the firm's unexported clients with FATCA details; Export sends the ticked
+    ''' clients' list by FTP, Sp_Fatcafileldccm writes their FATCA declaration into the export file and marks them
+    ''' exported, and the file is fetched into the folder the user picks; the exported client is listed no more.
+    ''' </summary>
+    <Fact>
+    Public Sub FatcaExportWritesTheTickedClientsDeclaration()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuFATCAdetailsExp", "frmFatcaDetailsExport", shown)
+        Dim screen = opened.Screen
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "fatcaexport1471")).FullName
+        Try
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lefirm").EditValue = "1"
+            Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = True
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFatcaExport")
+            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client Code"))).ToList()
+            Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
+            Assert.Contains("FT1472", listed())
+            grid.SetRowCellValue(listed().IndexOf("FT1471"), "Select", 1D)
+            ' The export file is named by the time of the click (day, year, hour, second): click early in a second.
+            Do While Now.Millisecond > 300 : Threading.Thread.Sleep(50) : Loop
+            Dim fetched = IO.Path.Combine(folder, "FATCA_ExportClientList" & Now.ToString("ddyyyyhhss") & ".csv")
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Export").PerformClick(), file:=fetched)
+                Assert.Single(ftp.Received)
+            End Using
+            Assert.Equal({"Do You Want To Export", "1 Records Exported"}, shown.Take(2))
+            Assert.EndsWith("Saved in " & fetched, shown.Last())
+            Assert.Equal({"FT1471|SANJAY GUPTA|ABCPG1471N|IN|DELHI|IN|ABCPG1471N|C|I|01"}, IO.File.ReadAllLines(fetched))
+            Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
+            Assert.DoesNotContain("FT1471", listed())
+        Finally
+            IO.Directory.Delete(folder, True)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' FATCA details export, XML option: Refresh lists the account holders of the report and entity types chosen (the
+    ''' client and its attorney); Export sends the ticked holders by FTP, sp_exportfatcadetails writes them into its XML
+    ''' report and names it, and the report is fetched into the folder the user picks.
+    ''' </summary>
+    <Fact>
+    Public Sub FatcaXmlExportWritesTheTickedHoldersReport()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuFATCAdetailsExp", "frmFatcaDetailsExport", shown)
+        Dim screen = opened.Screen
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "fatcaxml1471")).FullName
+        Try
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lefirm").EditValue = "1"
+            Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = True
+            Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkFATCAxmlExport").Checked = True
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leReportType").EditValue = "02"
+            Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leEntityType").EditValue = "I"
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFatcaExport")
+            Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
+            Dim rows = Enumerable.Range(0, grid.RowCount).Where(Function(r) CStr(grid.GetRowCellValue(r, "Client Code")) = "FT1471").ToList()
+            Assert.Equal({"1Holder", "3poa"}, rows.Select(Function(r) CStr(grid.GetRowCellValue(r, "CTYPE"))).ToArray())
+            rows.ForEach(Sub(r) grid.SetRowCellValue(r, "Select", 1D))
+            ' The report is named by the time of the click (day, year, hour, second): click early in a second.
+            Do While Now.Millisecond > 300 : Threading.Thread.Sleep(50) : Loop
+            Dim fetched = IO.Path.Combine(folder, "FATCAReport" & Now.ToString("ddyyyyhhss") & ".xml")
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Export").PerformClick(), file:=fetched)
+                Assert.Single(ftp.Received)
+            End Using
+            Assert.Equal({"Do You Want To Export", "2 Records Exported$" & IO.Path.GetFileName(fetched), "2 Records Exported"}, shown.Take(3))
+            Assert.EndsWith("Saved in " & fetched, shown.Last())
+            Dim report = XDocument.Load(fetched).Root
+            Assert.Equal("02", report.@ReportType)
+            Assert.Equal({"FT1471:1Holder:SANJAY GUPTA:ABCPG1471N", "FT1471:3poa:RAJESH GUPTA:ABCPG1473Q"}, report.<Account>.Select(Function(a) String.Join(":", a.<ClientCode>.Value, a.<HolderType>.Value, a.<Name>.Value, a.<PAN>.Value)).ToArray())
+        Finally
+            IO.Directory.Delete(folder, True)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     Private Shared Function Field(Of T)(screen As Form, name As String) As T
         Return CType(screen.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen), T)
     End Function
