@@ -138,3 +138,68 @@ BEGIN
   GET DIAGNOSTICS n = ROW_COUNT;
   oresult := '99' || n || ' Record(s) Re-Initialized Successfully';
 END $$;
+
+-- The transmit packages of the other account types, which the transmit and retransmit saves pick by the account type
+-- and the depositories' third-party flags (same parameters as PK_TRANSMITLD's): each reads the screen's file back and
+-- marks the verified clients it names transmitted, in the client master and in the details of each depository its
+-- name holds.
+CREATE FUNCTION zensatro.transmit_clients(iuact varchar, icfilename varchar, icfiledir varchar, ictransmittedby varchar,
+    bcdsl boolean, bnsdl boolean) RETURNS varchar
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[]; n integer := 0; k numeric;
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
+    UPDATE zensatro.tblclmast SET cclientstatus = 'T', ctransmittedby = upper(ictransmittedby),
+        dtransmitdate = localtimestamp, dfirsttransmitdate = coalesce(dfirsttransmitdate, localtimestamp)
+    WHERE cclientcode = btrim(r[1]) AND cclientstatus = 'V' RETURNING ncommonclientnumber INTO k;
+    CONTINUE WHEN k IS NULL;
+    n := n + 1;
+    IF bcdsl THEN UPDATE zensatro.tblcdslcldetails SET ccdslstatus = 'T' WHERE ncommonclientnumber = k; END IF;
+    IF bnsdl THEN UPDATE zensatro.tblnsdlcldetails SET cnsdlclstatus = 'T' WHERE ncommonclientnumber = k; END IF;
+  END LOOP;
+  RETURN '99' || n || CASE WHEN iuact = 'U' THEN ' Record(s) Retransmitted Successfully'
+                           ELSE ' Record(s) Transmitted Successfully' END;
+END $$;
+DO $$
+DECLARE p record;
+BEGIN
+  FOR p IN SELECT * FROM (VALUES ('pk_transmitldcdsl', true, false), ('pk_transmitldnsdl', false, true),
+      ('pk_transmitcdslnsdl', true, true), ('pk_transmitldcdslnsdl', true, true)) AS t(pkg, cdsl, nsdl) LOOP
+    EXECUTE format('CREATE SCHEMA %1$I; GRANT USAGE ON SCHEMA %1$I TO dba;
+      CREATE PROCEDURE %1$I.sp_transmit(OUT oresult varchar, iuact varchar, icldconnection varchar,
+        iccdslconnection varchar, icnsdlconnection varchar, icldthirdparty varchar, iccdslthirdparty varchar,
+        icnsdlthirdparty varchar, icfilename varchar, ictransmittedby varchar, icfiledir varchar,
+        icimportfilename1 varchar, icimportfilename2 varchar, icimportfilename3 varchar, icimportfilename4 varchar,
+        icimportfilename5 varchar, icdirectcdsl varchar, icdirectnsdl varchar, icbackoffcdsl varchar, icbackoffnsdl varchar)
+      LANGUAGE plpgsql SECURITY DEFINER AS $b$ BEGIN
+        oresult := zensatro.transmit_clients(iuact, icfilename, icfiledir, ictransmittedby, %2$L, %3$L);
+      END $b$', p.pkg, p.cdsl, p.nsdl);
+  END LOOP;
+END $$;
+
+-- NSDL's files of the clients in the screen's file, written beside it in the database's output folder, where the
+-- screen fetches them by FTP: each its NSDL account (client code, name, DP id, client id) in its POA, SMS, remission
+-- and fee file.
+CREATE PROCEDURE zensatro.sp_cmcreatensdlfiles(OUT oresult varchar, icfilename varchar, icfiledir varchar)
+LANGUAGE plpgsql SECURITY DEFINER AS $$
+DECLARE r text[]; n integer := 0; f text;
+BEGIN
+  FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
+    FOREACH f IN ARRAY ARRAY['NSDLPOA', 'NSDLSMS', 'NSDLREMI', 'NSDLFees'] LOOP
+      EXECUTE format('COPY (SELECT m.cclientcode, m.cclientname, d.cdpid, d.cclientboid FROM zensatro.tblclmast m
+          LEFT JOIN zensatro.tblnsdlcldetails d ON d.ncommonclientnumber = m.ncommonclientnumber WHERE m.cclientcode = %L)
+          TO %L WITH (FORMAT csv)', btrim(r[1]), rtrim(icfiledir, '/') || '/' || f || btrim(r[1]) || '.csv');
+    END LOOP;
+    n := n + 1;
+  END LOOP;
+  oresult := '99' || n || ' Client(s) NSDL Files Created';
+END $$;
+
+-- A CDSL client verified through the client master (form status DP, its BO id given) waiting for transmission; the
+-- transmit's list of a depository's clients reads that two-letter form status.
+ALTER TABLE zensatro.tblclmast ALTER COLUMN cformstatus TYPE varchar(2);
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, cformstatus,
+    crestricttransmit, cmaker, cchecker, dverifydate, dmodifieddate) VALUES
+(1415, 'CD1415', 'ANIL JOSHI', 2, 'V', 'DP', 'N', 'CCMADMIN', 'CCMADMIN', current_date, current_date);
+INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber, cbranchcode, ndpid, cclientboid) VALUES
+(1415, 'HO', 12000000, '1200000000001415');

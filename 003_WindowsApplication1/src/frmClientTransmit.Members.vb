@@ -113,16 +113,46 @@ Partial Public Class frmClientTransmit
                 .Add("icbackoffcdsl¥I¥C¥" & gcBACKOFFICECDSL)
                 .Add("icbackoffnsdl¥I¥C¥" & gcBACKOFFICENSDL)
             End With
-            ' The package follows the depositories the account type reaches (its LD, CDSL and NSDL connections); db/141 holds PK_TRANSMITLD's.
-            Dim lcpackage As String = "ZENSATRO.PK_TRANSMITLD"
-            If mcCDSLconn = "Y" And mcNSDLconn = "Y" Then
-                lcpackage = IIf(mcLDconn = "Y", "ZENSATRO.PK_TRANSMITLDCDSLNSDL", "ZENSATRO.PK_TRANSMITCDSLNSDL")
-            ElseIf mcCDSLconn = "Y" Then
-                lcpackage = "ZENSATRO.PK_TRANSMITLDCDSL"
-            ElseIf mcNSDLconn = "Y" Then
-                lcpackage = "ZENSATRO.PK_TRANSMITLDNSDL"
+            ' The package follows the account type and the depositories' third-party flags, as the retransmit's save routes
+            ' them; a client going to NSDL has its NSDL files made and fetched first.
+            Dim lcpackage As String = "", lcrefused As String = "", lbnsdlfiles As Boolean = False, lcresult As String = ""
+            Select Case leAcctType.Text
+                Case "Trading Client"
+                    If gcLDThirdParty = "N" And gcLdconnection = "Y" Then lcpackage = "PK_TRANSMITLD" Else lcrefused = "LD"
+                Case "CDSL Client", "CDSL and Trading Client"
+                    If gcCDSLThirdParty = "N" Then lcpackage = "PK_TransmitLDCDSL"
+                    If gcCDSLThirdParty = "Y" Then lcpackage = IIf(leAcctType.EditValue = 2, "", "PK_Transmitld") : lcrefused = IIf(lcpackage = "", "CDSL", "")
+                Case "NSDL Client", "NSDL and Trading Client"
+                    If gcNSDLThirdParty = "N" Then lcpackage = "PK_TransmitLDNSDL" : lbnsdlfiles = True
+                    If gcNSDLThirdParty = "Y" Then lcpackage = IIf(leAcctType.EditValue = 4, "", "PK_Transmitld") : lcrefused = IIf(lcpackage = "", "NSDL", "")
+                Case "CDSL and NSDL Client"
+                    If gcCDSLThirdParty = "N" And gcNSDLThirdParty = "Y" Then lcpackage = "PK_TransmitCDSLNSDL"
+                    lbnsdlfiles = gcCDSLThirdParty = "Y" And gcNSDLThirdParty = "N"
+                Case "Trading,CDSL,NSDL Client"
+                    lbnsdlfiles = gcNSDLThirdParty = "N"
+                    Select Case gcLDThirdParty & gcCDSLThirdParty & gcNSDLThirdParty
+                        Case "NNN" : lcpackage = "PK_TransmitLDCDSLNSDL"
+                        Case "YNN" : lcpackage = "PK_TransmitCDSLNSDL"
+                        Case "NYY" : lcpackage = "PK_Transmitld"
+                        Case "NNY" : lcpackage = "PK_TransmitLDCDSL"
+                        Case "NYN" : lcpackage = "PK_TransmitLDNSDL"
+                    End Select
+            End Select
+            If lcrefused <> "" Then
+                XtraMessageBox.Show("Third Party " & lcrefused & ". Hence Record can not be Transmitted", "ZENSATRO - " + Text)
+                Exit Sub
             End If
-            Dim lcresult As String = LD_ExecProcedure(lcpackage & ".SP_TRANSMIT", larrValues, gcUserId, gcUserPass, gcDataString(0), 1)
+            If lbnsdlfiles Then
+                lcresult = LD_ExecProcedure("ZENSATRO.sp_cmcreatensdlfiles", New ArrayList From {"oresult¥O¥C¥", "icfilename¥I¥C¥" & fileName, "icfiledir¥I¥C¥" & gcOutputfolder}, gcUserId, gcUserPass, gcDataString(0), 1)
+                For lnrow As Integer = 0 To grVwTransmit.RowCount - 1
+                    If grVwTransmit.GetRowCellValue(lnrow, "CCHK1") = 1 Then
+                        For Each lcfile As String In {"NSDLPOA", "NSDLSMS", "NSDLREMI", "NSDLFees"}
+                            If Not FtpDownload(gcNSDLoutput & "\nsdloutput", lcfile & grVwTransmit.GetRowCellValue(lnrow, "CCLIENTCODE").ToString.Trim & ".csv") Then Exit Sub
+                        Next
+                    End If
+                Next
+            End If
+            If lcpackage <> "" Then lcresult = LD_ExecProcedure("ZENSATRO." & lcpackage & ".SP_TRANSMIT", larrValues, gcUserId, gcUserPass, gcDataString(0), 1)
             XtraMessageBox.Show(lcresult.Substring(2), "ZENSATRO - " + Text, MessageBoxButtons.OK)
             If lcresult.Substring(0, 2) = "99" Then
                 lblRecordsTransmitted.Text = "Records Transmitted  " & lnticked

@@ -34,17 +34,20 @@ Public Class TransmitTests
 
     ''' <summary>
     ''' Transmit: the verified client listed for its account type is ticked and saved; its line goes in a file sent to
-    ''' the server, whose transmit procedure reads it back and marks the client transmitted.
+    ''' the server, whose transmit procedure, the account type's (PK_TRANSMITLD, PK_TransmitLDCDSL), reads it back and
+    ''' marks the client transmitted, a CDSL client in its CDSL details too.
     ''' </summary>
-    <Fact>
-    Public Sub VerifiedClientIsTransmitted()
+    <Theory>
+    <InlineData(1, "TR1411", "select cclientstatus from tblclmast where cclientcode = 'TR1411'")>
+    <InlineData(2, "CD1415", "select ccdslstatus from tblcdslcldetails where ncommonclientnumber = 1415")>
+    Public Sub VerifiedClientIsTransmitted(type As Integer, code As String, transmitted As String)
         Dim opened = OtherMastersTests.Opened("Transmit", "frmClientTransmit")
         Dim screen = opened.Screen
         Try
-            ChooseAccountType(screen, 1)
+            ChooseAccountType(screen, type)
             OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
             Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwTransmit")
-            Dim row = grid.LocateByValue("CCLIENTCODE", "TR1411")
+            Dim row = grid.LocateByValue("CCLIENTCODE", code)
             Assert.True(row >= 0)
             grid.SetRowCellValue(row, "CCHK1", 1D)
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
@@ -52,9 +55,10 @@ Public Class TransmitTests
                 Assert.Contains(ftp.Received, Function(f) f.StartsWith("Transmit"))
                 Assert.Contains(saved, Function(text) text.Contains("1 Record(s) Transmitted Successfully"))
             End Using
-            Assert.Equal("T", OtherMastersTests.Rows("select cclientstatus from tblclmast where cclientcode = 'TR1411'").Rows(0)(0))
+            Assert.Equal("T", OtherMastersTests.Rows("select cclientstatus from tblclmast where cclientcode = '" & code & "'").Rows(0)(0))
+            Assert.Equal("T", OtherMastersTests.Rows(transmitted).Rows(0)(0))
         Finally
-            ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode = 'TR1411'")
+            ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode = '" & code & "'")
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
