@@ -203,3 +203,9 @@ INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, n
 (1415, 'CD1415', 'ANIL JOSHI', 2, 'V', 'DP', 'N', 'CCMADMIN', 'CCMADMIN', current_date, current_date);
 INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber, cbranchcode, ndpid, cclientboid) VALUES
 (1415, 'HO', 12000000, '1200000000001415');
+-- An NSDL client unverified, modified and verified again (form status U), for the retransmit with its NSDL files.
+INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, cformstatus,
+    crestricttransmit, cmaker, cchecker, dverifydate, dmodifieddate) VALUES
+(1416, 'NS1416', 'KAVITA DESAI', 4, 'V', 'U', 'N', 'CCMADMIN', 'CCMADMIN', current_date, current_date);
+INSERT INTO zensatro.tblnsdlcldetails (ncommonclientnumber, cbranchcode, cdpid, cclientboid) VALUES
+(1416, 'HO', 'IN300001', '10001416');

@@ -102,6 +102,38 @@ Public Class TransmitTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Retransmit of an NSDL client: its NSDL files are made beside the file sent and fetched by FTP into the NSDL output
+    ''' folder (the NsdlOutput variable the login reads), then PK_TransmitLDNSDL transmits it again, in its NSDL details too.
+    ''' </summary>
+    <Fact>
+    Public Sub ReverifiedNsdlClientIsRetransmittedWithItsNsdlFiles()
+        Dim folder = Environment.GetEnvironmentVariable("NsdlOutput")
+        Environment.SetEnvironmentVariable("NsdlOutput", "/tmp/ccm/utl_file")
+        IO.Directory.CreateDirectory("/tmp/ccm/utl_file/nsdloutput")
+        Dim opened = OtherMastersTests.Opened("mnuClientRetransmit", "frmClientReTransmit")
+        Dim screen = opened.Screen
+        Try
+            ChooseAccountType(screen, 4)
+            OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
+            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwReTransmit")
+            Dim row = grid.LocateByValue("CCLIENTCODE", "NS1416")
+            Assert.True(row >= 0)
+            grid.SetRowCellValue(row, "CCHK1", 1D)
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Assert.Contains(OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick()), Function(text) text.Contains("1 Record(s) Retransmitted Successfully"))
+            End Using
+            For Each file In {"NSDLPOA", "NSDLSMS", "NSDLREMI", "NSDLFees"}
+                Assert.StartsWith("NS1416,KAVITA DESAI,IN300001,10001416", IO.File.ReadAllText("/tmp/ccm/utl_file/nsdloutput/" & file & "NS1416.csv"))
+            Next
+            Assert.Equal("T", OtherMastersTests.Rows("select cnsdlclstatus from tblnsdlcldetails where ncommonclientnumber = 1416").Rows(0)(0))
+        Finally
+            Environment.SetEnvironmentVariable("NsdlOutput", folder)
+            ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode = 'NS1416'")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>Edit Client Code: an active client's code is changed to the new one typed; on a Branch login through the service's host.</summary>
     <Theory>
     <InlineData(False)>
