@@ -34,17 +34,20 @@ Public Class TransmitTests
 
     ''' <summary>
     ''' Transmit: the verified client listed for its account type is ticked and saved; its line goes in a file sent to
-    ''' the server, whose transmit procedure reads it back and marks the client transmitted.
+    ''' the server, whose transmit procedure, the account type's (PK_TRANSMITLD, PK_TransmitLDCDSL), reads it back and
+    ''' marks the client transmitted, a CDSL client in its CDSL details too.
     ''' </summary>
-    <Fact>
-    Public Sub VerifiedClientIsTransmitted()
+    <Theory>
+    <InlineData(1, "TR1411", "select cclientstatus from tblclmast where cclientcode = 'TR1411'")>
+    <InlineData(2, "CD1415", "select ccdslstatus from tblcdslcldetails where ncommonclientnumber = 1415")>
+    Public Sub VerifiedClientIsTransmitted(type As Integer, code As String, transmitted As String)
         Dim opened = OtherMastersTests.Opened("Transmit", "frmClientTransmit")
         Dim screen = opened.Screen
         Try
-            ChooseAccountType(screen, 1)
+            ChooseAccountType(screen, type)
             OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
             Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwTransmit")
-            Dim row = grid.LocateByValue("CCLIENTCODE", "TR1411")
+            Dim row = grid.LocateByValue("CCLIENTCODE", code)
             Assert.True(row >= 0)
             grid.SetRowCellValue(row, "CCHK1", 1D)
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
@@ -52,9 +55,10 @@ Public Class TransmitTests
                 Assert.Contains(ftp.Received, Function(f) f.StartsWith("Transmit"))
                 Assert.Contains(saved, Function(text) text.Contains("1 Record(s) Transmitted Successfully"))
             End Using
-            Assert.Equal("T", OtherMastersTests.Rows("select cclientstatus from tblclmast where cclientcode = 'TR1411'").Rows(0)(0))
+            Assert.Equal("T", OtherMastersTests.Rows("select cclientstatus from tblclmast where cclientcode = '" & code & "'").Rows(0)(0))
+            Assert.Equal("T", OtherMastersTests.Rows(transmitted).Rows(0)(0))
         Finally
-            ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode = 'TR1411'")
+            ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode = '" & code & "'")
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
@@ -94,6 +98,38 @@ Public Class TransmitTests
             Assert.Equal("T", OtherMastersTests.Rows("select cclientstatus from tblclmast where cclientcode = 'TR1412'").Rows(0)(0))
         Finally
             ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode = 'TR1412'")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Retransmit of an NSDL client: its NSDL files are made beside the file sent and fetched by FTP into the NSDL output
+    ''' folder (the NsdlOutput variable the login reads), then PK_TransmitLDNSDL transmits it again, in its NSDL details too.
+    ''' </summary>
+    <Fact>
+    Public Sub ReverifiedNsdlClientIsRetransmittedWithItsNsdlFiles()
+        Dim folder = Environment.GetEnvironmentVariable("NsdlOutput")
+        Environment.SetEnvironmentVariable("NsdlOutput", "/tmp/ccm/utl_file")
+        IO.Directory.CreateDirectory("/tmp/ccm/utl_file/nsdloutput")
+        Dim opened = OtherMastersTests.Opened("mnuClientRetransmit", "frmClientReTransmit")
+        Dim screen = opened.Screen
+        Try
+            ChooseAccountType(screen, 4)
+            OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
+            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwReTransmit")
+            Dim row = grid.LocateByValue("CCLIENTCODE", "NS1416")
+            Assert.True(row >= 0)
+            grid.SetRowCellValue(row, "CCHK1", 1D)
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Assert.Contains(OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick()), Function(text) text.Contains("1 Record(s) Retransmitted Successfully"))
+            End Using
+            For Each file In {"NSDLPOA", "NSDLSMS", "NSDLREMI", "NSDLFees"}
+                Assert.StartsWith("NS1416,KAVITA DESAI,IN300001,10001416", IO.File.ReadAllText("/tmp/ccm/utl_file/nsdloutput/" & file & "NS1416.csv"))
+            Next
+            Assert.Equal("T", OtherMastersTests.Rows("select cnsdlclstatus from tblnsdlcldetails where ncommonclientnumber = 1416").Rows(0)(0))
+        Finally
+            Environment.SetEnvironmentVariable("NsdlOutput", folder)
+            ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode = 'NS1416'")
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
