@@ -79,10 +79,10 @@ GRANT ALL ON dbo.vw_mod_primaryinfo TO dba;
 INSERT INTO dbo.vw_mod_primaryinfo VALUES (1471, 'T1471', 'P', 'N', '9800001471', 'asha1471@localhost'),
   (1472, 'T1499', 'P', 'N', '9800001472', ''), (1473, 'T1471', 'M', 'N', '9800001473', '');
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
-(1471, 'MV1471', 'ASHA PATIL', current_date, 1);
-INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cmobilenumber) VALUES (1471, '9800000000');
+(14771, 'MV1471', 'ASHA PATIL', current_date, 1);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cmobilenumber) VALUES (14771, '9800000000');
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode, cterminalid) VALUES
-(1471, 'HO', '1', 'MV1471', 'T1471');
+(14771, 'HO', '1', 'MV1471', 'T1471');
 CREATE SCHEMA pk_clientmodifyviewimport;
 GRANT USAGE ON SCHEMA pk_clientmodifyviewimport TO dba;
 CREATE PROCEDURE pk_clientmodifyviewimport.readxml(OUT oresult varchar, icfilename varchar, icfiledirectory varchar,
@@ -131,9 +131,9 @@ END $$;
 -- its e-mail; the other options name no column here, so their lines are listed as failures. Each line's outcome goes
 -- to the bulk import's list (tbltemprgrimpdata), the answer gives the count kept after the message, '$'-separated.
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype) VALUES
-(1474, 'BK1474', 'GOPAL VERMA', current_date, 1);
-INSERT INTO zensatro.tblcldetails (ncommonclientnumber) VALUES (1474);
-INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES (1474, 'HO', '1', 'BO1474');
+(14774, 'BK1474', 'GOPAL VERMA', current_date, 1);
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber) VALUES (14774);
+INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode) VALUES (14774, 'HO', '1', 'BO1474');
 CREATE PROCEDURE zensatro.sp_cmreadlines(OUT oresult varchar, icoption varchar, icimportfilename varchar,
     icmainoption varchar, icfiledirectory varchar)
 LANGUAGE plpgsql SECURITY DEFINER AS $$

@@ -61,7 +61,7 @@ Partial Public Class FileImportTests
             Next
             shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
             Assert.Equal({"Do You Want To Import", "1 Client(s) Modified"}, shown)
-            Dim kept = OtherMastersTests.Rows("select cmobilenumber, cemailaddress from tblcldetails where ncommonclientnumber = 1471")
+            Dim kept = OtherMastersTests.Rows("select cmobilenumber, cemailaddress from tblcldetails where ncommonclientnumber = 14771")
             Assert.Equal({"9800001471:asha1471@localhost"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
             Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grconImportStats").DataSource, DataTable)
             Assert.Equal({"1471:Success", "1472:Rejected"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("ClientCode") & ":" & r("Status")).OrderBy(Function(s) s).ToArray())
@@ -109,7 +109,7 @@ Partial Public Class FileImportTests
             Assert.Equal("1", succeeded.Text)
             Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grConMain").DataSource, DataTable)
             Assert.Equal({"Success:BO1474", "Failure:BO1479"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("Status") & ":" & r("Back Office Code")).ToArray())
-            Assert.Equal("gopal1474@localhost", OtherMastersTests.Rows("select cemailaddress from tblcldetails where ncommonclientnumber = 1474").Rows(0)(0))
+            Assert.Equal("gopal1474@localhost", OtherMastersTests.Rows("select cemailaddress from tblcldetails where ncommonclientnumber = 14774").Rows(0)(0))
         Finally
             IO.File.Delete(file)
             OtherMastersTests.Leave(opened)
