@@ -7,12 +7,6 @@ Partial Public Class frmClientReTransmit
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim lcclientcodelist As String = ""
-        Dim lcsourcefiledir As String = ""
-        Dim lcfilename As String = ""
-        Dim lcdirfilename As String = ""
-        Dim lcshortfilename As String = ""
-        Dim loFileSize As Long = 0
-        Dim mcComm As ArrayList = New ArrayList
         If grVwReTransmit.RowCount = 0 Then
             XtraMessageBox.Show("No Details Found", "ZENSATRO - " + Text, MessageBoxButtons.OK)
             Exit Sub
@@ -21,7 +15,6 @@ Partial Public Class frmClientReTransmit
         ' is the 12-hour clock. Example: 2:05:09 PM with 7 gives "ReTransmit0205097.csv".
         Dim lnRandom As Integer = CInt(Rnd() * 10)
         Dim fileName As String = "ReTransmit" & Format(Now, "hhmmss") & Microsoft.VisualBasic.Right(lnRandom.ToString.Trim, 2) & ".csv"
-        Dim lcoption As String
         mCucat = "U"
         ' The audit entry is written before the file, so it is logged even if the upload fails or
         ' the user declines.
@@ -43,20 +36,37 @@ Partial Public Class frmClientReTransmit
 
         ' The writer has to be closed before the upload so the file is flushed and released.
         sw.Close()
+        TransmitFile(Me, grVwReTransmit, leAcctType, mcLDconn, mcCDSLconn, mcNSDLconn, mCucat, fileName, Sub() cmdRefresh_Click(sender, e))
+    End Sub
+
+    ''' <summary>
+    ''' The save of the retransmit (action U) and of the transmit (action A, frmClientTransmit): the file written in the
+    ''' output folder is sent and, answered Yes, the account type's transmit procedure reads it back; the grid's ticked
+    ''' clients (CCHK1 1) are the ones whose NSDL files are fetched; the screen's account type and depository connections
+    ''' go with the file. A successful transmit calls refresh.
+    ''' </summary>
+    Friend Shared Sub TransmitFile(ByVal screen As DevExpress.XtraEditors.XtraForm, ByVal grid As DevExpress.XtraGrid.Views.Grid.GridView, ByVal leAcctType As DevExpress.XtraEditors.LookUpEdit, ByVal mcLDconn As String, ByVal mcCDSLconn As String, ByVal mcNSDLconn As String, ByVal lcuact As String, ByVal fileName As String, ByVal refresh As Action)
+        Dim lcsourcefiledir As String = ""
+        Dim lcfilename As String = ""
+        Dim lcdirfilename As String = ""
+        Dim lcshortfilename As String = ""
+        Dim loFileSize As Long = 0
+        Dim mcComm As ArrayList = New ArrayList
+        Dim lcoption As String
         ' If the upload fails, the method stops before the prompt, so nothing reaches the
         ' databases.
         If Ftptransfer(gcLocalOutPutFolder, "\" & fileName) = False Then
             Exit Sub
         End If
         ' No and Cancel both end here, but by this point the file has already been uploaded.
-        lcoption = CStr(XtraMessageBox.Show("Do You Want To Update", "ZENSATRO - " + Text, MessageBoxButtons.YesNoCancel))
+        lcoption = CStr(XtraMessageBox.Show("Do You Want To Update", "ZENSATRO - " + screen.Text, MessageBoxButtons.YesNoCancel))
         If lcoption = DialogResult.Yes Then
             Try
                 Dim lcresult As String
                 Dim larrValues As ArrayList = New ArrayList
                 With larrValues
                     .Add("oresult¥O¥C¥")
-                    .Add("iuact¥I¥C¥U")
+                    .Add("iuact¥I¥C¥" & lcuact)
                     .Add("icldconnection¥I¥C¥" & mcLDconn)
                     .Add("iccdslconnection¥I¥C¥" & mcCDSLconn)
                     .Add("icnsdlconnection¥I¥C¥" & mcNSDLconn)
@@ -87,7 +97,7 @@ Partial Public Class frmClientReTransmit
                         If gcLDThirdParty = "N" And gcLdconnection = "Y" Then
                             lcresult = LD_ExecProcedure("ZENSATRO.PK_TRANSMITLD.SP_TRANSMIT", larrValues, gcUserId, gcUserPass, gcDataString(0), 1)
                         Else
-                            XtraMessageBox.Show("Third Party LD. Hence Record can not be Transmitted", "ZENSATRO - " + Text)
+                            XtraMessageBox.Show("Third Party LD. Hence Record can not be Transmitted", "ZENSATRO - " + screen.Text)
                             Exit Sub
                         End If
                     Case "CDSL Client", "CDSL and Trading Client"
@@ -99,7 +109,7 @@ Partial Public Class frmClientReTransmit
                             ' Of the two account types in this Case, only EditValue 2 is refused.
                             ' The other goes to PK_Transmitld.
                             If leAcctType.EditValue = 2 Then
-                                XtraMessageBox.Show("Third Party CDSL. Hence Record can not be Transmitted", "ZENSATRO - " + Text)
+                                XtraMessageBox.Show("Third Party CDSL. Hence Record can not be Transmitted", "ZENSATRO - " + screen.Text)
                                 Exit Sub
                             End If
                             lcresult = LD_ExecProcedure("ZENSATRO.PK_Transmitld.sp_transmit", larrValues, gcUserId, gcUserPass, gcDataString(0), 1)
@@ -115,10 +125,10 @@ Partial Public Class frmClientReTransmit
                             lcresult = LD_ExecProcedure("ZENSATRO.sp_cmcreatensdlfiles", mcComm, gcUserId, gcUserPass, gcDataString(0), 1)
                             lcfilename = gcNSDLoutput & "\" & "nsdloutput"
                             Dim lncommonclientnumber As String = ""
-                            For lncnt As Integer = 0 To grVwReTransmit.RowCount - 1
+                            For lncnt As Integer = 0 To grid.RowCount - 1
                                 ' Only rows with CCHK1 = 1 get their four NSDL files downloaded.
-                                If grVwReTransmit.GetRowCellValue(lncnt, "CCHK1") = 1 Then
-                                    lncommonclientnumber = grVwReTransmit.GetRowCellValue(lncnt, "CCLIENTCODE").ToString.Trim
+                                If grid.GetRowCellValue(lncnt, "CCHK1") = 1 Then
+                                    lncommonclientnumber = grid.GetRowCellValue(lncnt, "CCLIENTCODE").ToString.Trim
                                     If Not FtpDownload(lcfilename, "NSDLPOA" & lncommonclientnumber & ".csv") Then
                                         Exit Sub
                                     End If
@@ -141,7 +151,7 @@ Partial Public Class frmClientReTransmit
                             ' Of the two account types in this Case, only EditValue 4 is refused.
                             ' The other goes to PK_Transmitld.
                             If leAcctType.EditValue = 4 Then
-                                XtraMessageBox.Show("Third Party NSDL. Hence Record can not be Transmitted", "ZENSATRO - " + Text)
+                                XtraMessageBox.Show("Third Party NSDL. Hence Record can not be Transmitted", "ZENSATRO - " + screen.Text)
                                 Exit Sub
                             End If
                             lcresult = LD_ExecProcedure("ZENSATRO.PK_Transmitld.sp_transmit", larrValues, gcUserId, gcUserPass, gcDataString(0), 1)
@@ -202,9 +212,9 @@ Partial Public Class frmClientReTransmit
                             lcresult = LD_ExecProcedure("ZENSATRO.sp_cmcreatensdlfiles", mcComm, gcUserId, gcUserPass, gcDataString(0), 1)
                             lcfilename = gcNSDLoutput & "\" & "nsdloutput"
                             Dim lncommonclientnumber As String = ""
-                            For lncnt As Integer = 0 To grVwReTransmit.RowCount - 1
-                                If grVwReTransmit.GetRowCellValue(lncnt, "CCHK1") = 1 Then
-                                    lncommonclientnumber = grVwReTransmit.GetRowCellValue(lncnt, "CCLIENTCODE").ToString.Trim
+                            For lncnt As Integer = 0 To grid.RowCount - 1
+                                If grid.GetRowCellValue(lncnt, "CCHK1") = 1 Then
+                                    lncommonclientnumber = grid.GetRowCellValue(lncnt, "CCLIENTCODE").ToString.Trim
                                     If Not FtpDownload(lcfilename, "NSDLPOA" & lncommonclientnumber & ".csv") Then
                                         Exit Sub
                                     End If
@@ -244,15 +254,15 @@ Partial Public Class frmClientReTransmit
                 ' message shown. Only "99" counts as success and refreshes the grid. If no
                 ' procedure ran, lcresult is empty, Substring throws, and the Catch handles it.
                 If lcresult.Substring(0, 2) <> "99" Then
-                    XtraMessageBox.Show(lcresult.Substring(2), "ZENSATRO - " + Text, MessageBoxButtons.OK)
+                    XtraMessageBox.Show(lcresult.Substring(2), "ZENSATRO - " + screen.Text, MessageBoxButtons.OK)
                     Exit Sub
                 Else
-                    XtraMessageBox.Show(lcresult.Substring(2), "ZENSATRO - " + Text, MessageBoxButtons.OK)
+                    XtraMessageBox.Show(lcresult.Substring(2), "ZENSATRO - " + screen.Text, MessageBoxButtons.OK)
                     ' A successful transmit reloads the list.
-                    cmdRefresh_Click(sender, e)
+                    refresh()
                 End If
             Catch loex As Exception
-                CatchOperations(loex, Me)
+                CatchOperations(loex, screen)
             End Try
         ElseIf lcoption = DialogResult.Cancel Then
 

@@ -4,7 +4,7 @@ Imports DevExpress.XtraEditors
 
 ' Members that this program's pieces of frmClientTransmit (.2.2, .3.2, .4.2) call or whose buttons they enable, and
 ' that no piece of this program's version holds (the other version's save is another program's): written from those callers and from frmClientReTransmit's pieces of the same program,
-' which hold the same jobs for clients already transmitted.
+' which hold the same jobs for clients already transmitted; the save hands its file on to the retransmit's (TransmitFile).
 Partial Public Class frmClientTransmit
     Inherits DevExpress.XtraEditors.XtraForm
 
@@ -59,8 +59,8 @@ Partial Public Class frmClientTransmit
     End Function
 
     ''' <summary>
-    ''' Transmit: the ticked clients (CCHK1 1) go, one line each, into a file that is sent to the server's output folder;
-    ''' answered Yes, the account type's transmit procedure reads that file back and marks them transmitted.
+    ''' Transmit: the ticked clients (CCHK1 1) go, one line each, into a file; the retransmit's save (TransmitFile, action A)
+    ''' sends it to the server's output folder and, answered Yes, has the account type's transmit procedure read it back.
     ''' </summary>
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
         grVwTransmit.CloseEditor()
@@ -87,81 +87,12 @@ Partial Public Class frmClientTransmit
                 End If
             Next
         End Using
-        If Ftptransfer(gcLocalOutPutFolder, "\" & fileName) = False Then Exit Sub
-        If XtraMessageBox.Show("Do You Want To Update", "ZENSATRO - " + Text, MessageBoxButtons.YesNoCancel) <> DialogResult.Yes Then Exit Sub
-        Try
-            Dim larrValues As New ArrayList
-            With larrValues
-                .Add("oresult¥O¥C¥")
-                .Add("iuact¥I¥C¥" & mCucat)
-                .Add("icldconnection¥I¥C¥" & mcLDconn)
-                .Add("iccdslconnection¥I¥C¥" & mcCDSLconn)
-                .Add("icnsdlconnection¥I¥C¥" & mcNSDLconn)
-                .Add("icldthirdparty¥I¥C¥" & gcLDThirdParty)
-                .Add("iccdslthirdparty¥I¥C¥" & gcCDSLThirdParty)
-                .Add("icnsdlthirdparty¥I¥C¥" & gcNSDLThirdParty)
-                .Add("icfilename¥I¥C¥" & fileName)
-                .Add("ictransmittedby¥I¥C¥" & gcUserId)
-                .Add("icfiledir¥I¥C¥" & gcOutputfolder)
-                .Add("icimportfilename1¥I¥C¥ ")
-                .Add("icimportfilename2¥I¥C¥ ")
-                .Add("icimportfilename3¥I¥C¥ ")
-                .Add("icimportfilename4¥I¥C¥ ")
-                .Add("icimportfilename5¥I¥C¥ ")
-                .Add("icdirectcdsl¥I¥C¥" & gcDIRECTCDSL)
-                .Add("icdirectnsdl¥I¥C¥" & gcDIRECTNSDL)
-                .Add("icbackoffcdsl¥I¥C¥" & gcBACKOFFICECDSL)
-                .Add("icbackoffnsdl¥I¥C¥" & gcBACKOFFICENSDL)
-            End With
-            ' The package follows the account type and the depositories' third-party flags, as the retransmit's save routes
-            ' them; a client going to NSDL has its NSDL files made and fetched first.
-            Dim lcpackage As String = "", lcrefused As String = "", lbnsdlfiles As Boolean = False, lcresult As String = ""
-            Select Case leAcctType.Text
-                Case "Trading Client"
-                    If gcLDThirdParty = "N" And gcLdconnection = "Y" Then lcpackage = "PK_TRANSMITLD" Else lcrefused = "LD"
-                Case "CDSL Client", "CDSL and Trading Client"
-                    If gcCDSLThirdParty = "N" Then lcpackage = "PK_TransmitLDCDSL"
-                    If gcCDSLThirdParty = "Y" Then lcpackage = IIf(leAcctType.EditValue = 2, "", "PK_Transmitld") : lcrefused = IIf(lcpackage = "", "CDSL", "")
-                Case "NSDL Client", "NSDL and Trading Client"
-                    If gcNSDLThirdParty = "N" Then lcpackage = "PK_TransmitLDNSDL" : lbnsdlfiles = True
-                    If gcNSDLThirdParty = "Y" Then lcpackage = IIf(leAcctType.EditValue = 4, "", "PK_Transmitld") : lcrefused = IIf(lcpackage = "", "NSDL", "")
-                Case "CDSL and NSDL Client"
-                    If gcCDSLThirdParty = "N" And gcNSDLThirdParty = "Y" Then lcpackage = "PK_TransmitCDSLNSDL"
-                    lbnsdlfiles = gcCDSLThirdParty = "Y" And gcNSDLThirdParty = "N"
-                Case "Trading,CDSL,NSDL Client"
-                    lbnsdlfiles = gcNSDLThirdParty = "N"
-                    Select Case gcLDThirdParty & gcCDSLThirdParty & gcNSDLThirdParty
-                        Case "NNN" : lcpackage = "PK_TransmitLDCDSLNSDL"
-                        Case "YNN" : lcpackage = "PK_TransmitCDSLNSDL"
-                        Case "NYY" : lcpackage = "PK_Transmitld"
-                        Case "NNY" : lcpackage = "PK_TransmitLDCDSL"
-                        Case "NYN" : lcpackage = "PK_TransmitLDNSDL"
-                    End Select
-            End Select
-            If lcrefused <> "" Then
-                XtraMessageBox.Show("Third Party " & lcrefused & ". Hence Record can not be Transmitted", "ZENSATRO - " + Text)
-                Exit Sub
-            End If
-            If lbnsdlfiles Then
-                lcresult = LD_ExecProcedure("ZENSATRO.sp_cmcreatensdlfiles", New ArrayList From {"oresult¥O¥C¥", "icfilename¥I¥C¥" & fileName, "icfiledir¥I¥C¥" & gcOutputfolder}, gcUserId, gcUserPass, gcDataString(0), 1)
-                For lnrow As Integer = 0 To grVwTransmit.RowCount - 1
-                    If grVwTransmit.GetRowCellValue(lnrow, "CCHK1") = 1 Then
-                        For Each lcfile As String In {"NSDLPOA", "NSDLSMS", "NSDLREMI", "NSDLFees"}
-                            If Not FtpDownload(gcNSDLoutput & "\nsdloutput", lcfile & grVwTransmit.GetRowCellValue(lnrow, "CCLIENTCODE").ToString.Trim & ".csv") Then Exit Sub
-                        Next
-                    End If
-                Next
-            End If
-            If lcpackage <> "" Then lcresult = LD_ExecProcedure("ZENSATRO." & lcpackage & ".SP_TRANSMIT", larrValues, gcUserId, gcUserPass, gcDataString(0), 1)
-            XtraMessageBox.Show(lcresult.Substring(2), "ZENSATRO - " + Text, MessageBoxButtons.OK)
-            If lcresult.Substring(0, 2) = "99" Then
+        frmClientReTransmit.TransmitFile(Me, grVwTransmit, leAcctType, mcLDconn, mcCDSLconn, mcNSDLconn, mCucat, fileName,
+            Sub()
                 lblRecordsTransmitted.Text = "Records Transmitted  " & lnticked
                 cmdRefresh.Enabled = True
                 cmdRefresh_Click(sender, e)
-            End If
-        Catch loex As Exception
-            CatchOperations(loex, Me)
-        End Try
+            End Sub)
     End Sub
 
     Private Sub cmdExcel_Click(sender As Object, e As EventArgs) Handles cmdExcel.Click
