@@ -102,4 +102,10 @@ Partial Class frmCKYCConsentSetting
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents btnSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents grconConsent As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvwConsent As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnExit As DevExpress.XtraEditors.SimpleButton
 End Class

@@ -14,12 +14,6 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub mnuCDDDocMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDDDocMaster.ItemClick
-        frmCDDDocMaster.MdiParent = Me
-        frmCDDDocMaster.Show()
-        mnuCDDDocMaster.Enabled = True
-    End Sub
-
     Private Sub mnuFATCAModification_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFATCAModification.ItemClick
         Dim lcMenuName As String = "FATCADETAILUPDATION"
         Dim lcSpecname As String = ""

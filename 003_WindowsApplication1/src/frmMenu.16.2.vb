@@ -488,4 +488,10 @@ Partial Public Class frmMenu
         frmRgrBulkimpdata.Show()
         mnuDalvezoBulkImp.Enabled = False
     End Sub
+
+    Private Sub mnuCDDDocMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDDDocMaster.ItemClick
+        frmCDDDocMaster.MdiParent = Me
+        frmCDDDocMaster.Show()
+        mnuCDDDocMaster.Enabled = True
+    End Sub
 End Class

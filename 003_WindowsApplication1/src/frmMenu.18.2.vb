@@ -272,4 +272,29 @@ Partial Public Class frmMenu
         frmLDClientImport.Show()
         mnuLdClientImport.Enabled = False
     End Sub
+
+    Private Sub mnuCKYCDataReconcile_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCKYCDataReconcile.ItemClick
+
+        Const cModule As String = "CKYCConsentsetting"
+        Const cModule1 As String = ""
+        If Checkrole(cModule, cModule1) = False Then Exit Sub
+        ' A new response-file window is created on each click and the item is not disabled, so
+        ' repeated clicks open more windows.
+        Dim frmckycresp As New frmCKYCResponseFile
+
+        frmckycresp.MdiParent = Me
+        frmckycresp.Show()
+    End Sub
+
+    Private Sub mnuCKYCConsentsetting_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCKYCConsentsetting.ItemClick
+
+        Const cModule As String = "CKYCConsentsetting"
+        Const cModule1 As String = ""
+        If Checkrole(cModule, cModule1) = False Then Exit Sub
+
+        ' This window object is reused, so the menu item is disabled once it is shown.
+        frmCKYCConsentSetting.MdiParent = Me
+        frmCKYCConsentSetting.Show()
+        mnuCKYCConsentsetting.Enabled = False
+    End Sub
 End Class

@@ -28,12 +28,6 @@ Partial Public Class frmMenu
         mnuInstitutionalClient.Enabled = False
     End Sub
 
-    Private Sub mnuCddModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCddModification.ItemClick
-        FrmCDDModification.MdiParent = Me
-        FrmCDDModification.Show()
-        mnuCddModification.Enabled = False
-    End Sub
-
     Private Sub mnuAccountMerging_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAccountMerging.ItemClick
         Dim pnAction As String = "modifyaccount"
         Dim pnReason As String = ""

@@ -452,4 +452,10 @@ Partial Public Class frmMenu
         frmJVFileExport.Show()
         mnuJVfileExport.Enabled = False
     End Sub
+
+    Private Sub mnuCddModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCddModification.ItemClick
+        FrmCDDModification.MdiParent = Me
+        FrmCDDModification.Show()
+        mnuCddModification.Enabled = False
+    End Sub
 End Class

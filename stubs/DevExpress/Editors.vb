@@ -933,8 +933,14 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Protected Overrides Function PopupColumns() As List(Of Tuple(Of String, String))
+            ' As DevExpress's look-up does, an empty column list is filled with the data source's fields when the popup first opens.
+            If Properties.Columns.Count = 0 Then Properties.PopulateColumns()
             Dim cols = Properties.Columns.Where(Function(c) c.Visible).Select(Function(c) Tuple.Create(c.FieldName, c.Caption)).ToList()
             Return If(cols.Count > 0, cols, MyBase.PopupColumns())
+        End Function
+
+        Public Overloads Function GetColumnValue(column As LookUpColumnInfo) As Object
+            Return GetColumnValue(column.FieldName)
         End Function
     End Class
 

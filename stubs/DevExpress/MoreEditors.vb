@@ -589,5 +589,12 @@ Namespace DevExpress.XtraVerticalGrid
                 RecordIndex = value
             End Set
         End Property
+
+        Public ReadOnly Property OptionsMenu As New VGridOptionsMenu
+    End Class
+
+    ''' <summary>Whether the grid's context menu may show (this grid shows none of its own).</summary>
+    Public Class VGridOptionsMenu
+        Public Property EnableContextMenu As Boolean = True
     End Class
 End Namespace
