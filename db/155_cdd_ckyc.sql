@@ -156,6 +156,20 @@ INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, cckycno, 
 (1555, 1, '50015500000001', 'F', '01', '01', 'R', '01', 'RAMESH RAO', 'SITA RAO');
 INSERT INTO zensatro.tblccmkraclpfradd (ncommonclientnumber, nholder) VALUES (1555, 1);
 
+-- Oracle's DECODE with ten and with thirteen search/result pairs and no default (the reconcile's occupations): the
+-- first match, else NULL.
+CREATE FUNCTION zensatro.decode(expr text, s1 text, r1 text, s2 text, r2 text, s3 text, r3 text, s4 text, r4 text, s5
+    text, r5 text, s6 text, r6 text, s7 text, r7 text, s8 text, r8 text, s9 text, r9 text, s10 text, r10 text) RETURNS
+    text
+LANGUAGE sql IMMUTABLE AS $$ SELECT CASE expr WHEN s1 THEN r1 WHEN s2 THEN r2 WHEN s3 THEN r3 WHEN s4 THEN r4 WHEN s5
+    THEN r5 WHEN s6 THEN r6 WHEN s7 THEN r7 WHEN s8 THEN r8 WHEN s9 THEN r9 WHEN s10 THEN r10 END $$;
+CREATE FUNCTION zensatro.decode(expr text, s1 text, r1 text, s2 text, r2 text, s3 text, r3 text, s4 text, r4 text, s5
+    text, r5 text, s6 text, r6 text, s7 text, r7 text, s8 text, r8 text, s9 text, r9 text, s10 text, r10 text, s11 text,
+    r11 text, s12 text, r12 text, s13 text, r13 text) RETURNS text
+LANGUAGE sql IMMUTABLE AS $$ SELECT CASE expr WHEN s1 THEN r1 WHEN s2 THEN r2 WHEN s3 THEN r3 WHEN s4 THEN r4 WHEN s5
+    THEN r5 WHEN s6 THEN r6 WHEN s7 THEN r7 WHEN s8 THEN r8 WHEN s9 THEN r9 WHEN s10 THEN r10 WHEN s11 THEN r11 WHEN s12
+    THEN r12 WHEN s13 THEN r13 END $$;
+
 CREATE SCHEMA IF NOT EXISTS pk_ckycdatareconcile;
 GRANT USAGE ON SCHEMA pk_ckycdatareconcile TO PUBLIC;
 

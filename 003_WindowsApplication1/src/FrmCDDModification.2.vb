@@ -81,7 +81,7 @@ Public Class FrmCDDModification
                         .mnCompany.Enabled = True
                         .mnumandatory.Enabled = True
                         .mnuResetDisplay.Enabled = True
-                        .mnuAddressMast.Enabled = True
+                        .mnuCddModification.Enabled = True
                     End With
                     Call Me.Close()
                 End If

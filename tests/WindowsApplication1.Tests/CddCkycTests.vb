@@ -120,4 +120,124 @@ Public Class CddCkycTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+    ''' <summary>Raises the editor's Validating, as leaving it after choosing a value does (the popup opened first, as the user opens it).</summary>
+    Private Shared Function Choose(screen As Form, editor As String, value As Object, Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
+        Dim box = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, editor)
+        box.ShowPopup()
+        box.ClosePopup()
+        box.EditValue = value
+        Return OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnValidating", Any).Invoke(box, {New System.ComponentModel.CancelEventArgs()}), answer)
+    End Function
+
+    ''' <summary>
+    ''' CDD Modification: Refresh lists every CDD row linked to the PAN through common client numbers, however far; the
+    ''' risk type chosen for the ticked rows records the category change and the next review (12 months for an individual,
+    ''' 6 for a non-individual), PEP Y marks the PAN's own rows Y and the others C; Save sends the file by FTP and
+    ''' sp_cmcddmodification keeps it.
+    ''' </summary>
+    <Fact>
+    Public Sub CddModificationChangesTheRiskOfEveryLinkedPan()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = Open("mnuCddModification", "FrmCDDModification", shown)
+        Dim screen = opened.Screen
+        Try
+            OtherMastersTests.Type(screen, "cTxtPANNo", "AAAPC1551A")
+            OtherMastersTests.Click(screen, "Refresh")
+            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
+            Dim listed = Function(column As String) Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, column))).ToArray()
+            Assert.Equal({"CD1551:AAAPC1551A", "CD1552:AAAPC1551A", "CD1552:AAAPC1552B", "CD1553:AAAPC1552B"},
+                         Enumerable.Range(0, grid.RowCount).Select(Function(r) grid.GetRowCellValue(r, "ClientCode") & ":" & grid.GetRowCellValue(r, "PanNo")).OrderBy(Function(x) x).ToArray())
+            OtherMastersTests.Click(screen, "Edit")
+            Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkselectall").Checked = True
+            Assert.Empty(Choose(screen, "LeRiskType", "CDDHIGH"))
+            Assert.Empty(Choose(screen, "LePEP", "Y"))
+            Assert.All(listed("RiskType"), Sub(v) Assert.Equal("CDDHIGH", v))
+            Assert.All(listed("Old Risk Type"), Sub(v) Assert.Equal("CDDLOW", v))
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Click(screen, "Save")
+                Assert.Single(ftp.Received)
+            End Using
+            Assert.Equal({"Do You Want To Save", "4 CDD Record(s) Modified"}, shown)
+            Dim kept = OtherMastersTests.Rows("select ncommonclientnumber || ':' || cpannumber || ':' || crisktype || ':' || cpepflag || ':' || cpeppan || ':' || ccategorychangepanflag || ':' || coldrisktype || ':' || to_char(dnextreviewdate, 'YYYY-MM-DD') from tblclcdddetails where ncommonclientnumber between 1551 and 1553 order by 1")
+            Dim due = Function(months As Integer) Today.AddMonths(months).ToString("yyyy-MM-dd")
+            Assert.Equal({"1551:AAAPC1551A:CDDHIGH:Y:AAAPC1551A:Y:CDDLOW:" & due(12), "1552:AAAPC1551A:CDDHIGH:Y:AAAPC1551A:Y:CDDLOW:" & due(12),
+                          "1552:AAAPC1552B:CDDHIGH:C:AAAPC1551A:Y:CDDLOW:" & due(12), "1553:AAAPC1552B:CDDHIGH:C:AAAPC1551A:Y:CDDLOW:" & due(6)},
+                         kept.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+            Assert.Equal("CDDLOW", CStr(OtherMastersTests.Rows("select crisktype from tblclcdddetails where ncommonclientnumber = 1554").Rows(0)(0)))
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Click(screen, "Exit"))
+            Assert.True(opened.Button.Enabled)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' CDD Modification's checks: Refresh without a PAN says so; a risk type of a lower level than the PAN holds asks
+    ''' first and, refused, leaves the rows as they are; with no row ticked a risk type is not applied.
+    ''' </summary>
+    <Fact>
+    Public Sub CddModificationChecksThePanTheTicksAndALowerRisk()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = Open("mnuCddModification", "FrmCDDModification", shown)
+        Dim screen = opened.Screen
+        Try
+            Assert.Equal({"Pan No Cannot Be Blank"}, OtherMastersTests.Click(screen, "Refresh"))
+            OtherMastersTests.Rows("update tblclcdddetails set crisktype = 'CDDHIGH' where ncommonclientnumber = 1554")
+            OtherMastersTests.Type(screen, "cTxtPANNo", "AAAPC1554D")
+            OtherMastersTests.Click(screen, "Refresh")
+            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
+            Assert.Equal(1, grid.RowCount)
+            Assert.Equal({"Please select the client "}, Choose(screen, "LeRiskType", "CDDLOW"))
+            Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkselectall").Checked = True
+            Assert.Equal({"Risk Level You have Selcted is lesser than Current , Do you want to change"}, Choose(screen, "LeRiskType", "CDDLOW", DialogResult.No))
+            Assert.Equal("CDDHIGH", CStr(grid.GetRowCellValue(0, "RiskType")))
+            Choose(screen, "LeRiskType", "CDDLOW")
+            Assert.Equal("CDDLOW", CStr(grid.GetRowCellValue(0, "RiskType")))
+            Assert.Equal("CDDHIGH", CStr(grid.GetRowCellValue(0, "Old Risk Type")))
+        Finally
+            OtherMastersTests.Rows("update tblclcdddetails set crisktype = 'CDDLOW' where ncommonclientnumber = 1554")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' CKYC Data Reconcile: Import sends the registry's response file by FTP and reads it (sp_readckycEODfile); the
+    ''' client's fields that differ from the registry's are listed under Without Consent or With Consent as the consent
+    ''' setting gives; Save keeps every field without consent and the ticked ones with it (sp_readckycdata); Transmit
+    ''' sends them to the back office and, ticked, to CDSL.
+    ''' </summary>
+    <Fact>
+    Public Sub ReconcileListsTheDifferencesAndKeepsTheChosenOnes()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = Open("mnuCKYCDataReconcile", "frmCKYCResponseFile", shown)
+        Dim screen = opened.Screen
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "ckycresponse1555.txt")
+        Try
+            IO.File.WriteAllLines(file, {
+                "cclientcode|cconstitutiontype|nacctholdertype|nckycrefno|capplicantprefix|capplicantfirstname|capplicantlastname|capplicantname|cfatherspouseflag|cfatherspousename|cmothername|cgender|cmaritalstatus|cnationality|ddateofbirth|cresidentialstatus|cpermanentaddress1|cpermanentaddress2|cpermanentcity|cpermanentstate|cpermanentcountry|cpermanentpin|ccorrespondenceaddcountry|nmobile|cemailid",
+                "CK1555|01|1|50015500000001|MRS|ASHA|RAO|ASHA RAO|01|RAMESH RAO|SITA RAO|F|01|IN|1985-03-01|01|14 LAKE ROAD|ANDHERI|MUMBAI|MH|IN|400053|IN|9800009999|asha.rao@localhost"})
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                shown = Press(screen, "btnImport", file)
+                Assert.Equal({"Do You Want To Import File", "1 CKYC Record(s) Imported"}, shown.Where(Function(m) m.Trim() <> ""))
+                Dim main = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwCKYC")
+                Assert.Equal(1, main.RowCount)
+                Dim differences = Function(view As String)
+                                      Dim g = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, view)
+                                      Return Enumerable.Range(0, g.RowCount).Select(Function(r) String.Join(":", {"CCLIENTCODE", "CFIELDNAME", "CCCMDATA", "CCKYCDATA"}.Select(Function(c) CStr(g.GetRowCellValue(r, c))))).ToArray()
+                                  End Function
+                Assert.Equal({"CK1555:PERMANENTADDRESS1:12 LAKE ROAD:14 LAKE ROAD"}, differences("GrvwDataWithoutConcent"))
+                Assert.Equal({"CK1555:MOBILE:9800001555:9800009999"}, differences("GrvwDataWithConcent"))
+                Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrvwDataWithConcent").SelectRow(0)
+                Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkTransmittoCDSL").Checked = True
+                Assert.Equal({"Do You Want To Save", "2 Correction(s) Saved"}, Press(screen, "btnSave"))
+            End Using
+            Dim kept = Function() OtherMastersTests.Rows("select cfieldname || ':' || cccmdata || ':' || cckycdata || ':' || ccdslupdateflag || ':' || (dldtransmit is not null) || ':' || (dcdsltransmit is not null) from tblckycreconcile where cckycfilename = 'ckycresponse1555.txt' order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
+            Assert.Equal({"MOBILE:9800001555:9800009999:Y:false:false", "PERMANENTADDRESS1:12 LAKE ROAD:14 LAKE ROAD:Y:false:false"}, kept())
+            Assert.Equal({"Updated Sucessfully to LD And CDSL"}, Press(screen, "btnTransmit"))
+            Assert.Equal({"MOBILE:9800001555:9800009999:Y:true:true", "PERMANENTADDRESS1:12 LAKE ROAD:14 LAKE ROAD:Y:true:true"}, kept())
+            Assert.Equal({"Do You Want To Exit"}, Press(screen, "btnExit"))
+        Finally
+            IO.File.Delete(file)
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
