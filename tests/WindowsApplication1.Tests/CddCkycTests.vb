@@ -76,6 +76,30 @@ Public Class CddCkycTests
         End Try
     End Sub
 
+    ''' <summary>On a Branch login CDD Document Master adds, finds and deletes a document through the service's host.</summary>
+    <Fact>
+    Public Sub DocumentMasterWorksThroughTheServiceOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuCDDDocMaster", "frmCDDDocMaster", branch:=True)
+                Dim screen = opened.Screen
+                OtherMastersTests.Click(screen, "Add")
+                OtherMastersTests.Type(screen, "ctxtDocCode", "NREGA")
+                OtherMastersTests.Type(screen, "ctxtDocDesc", "NREGA JOB CARD")
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, OtherMastersTests.Click(screen, "Save"))
+                Assert.Equal({"Browse : CDD Document Master Details"}, OtherMastersTests.Click(screen, "Browse", pick:="NREGA"))
+                Assert.Equal("NREGA JOB CARD", Member(Of Control)(screen, "ctxtDocDesc").Text)
+                Assert.Equal({"Do You Want To Delete", "Master Details Deleted Successfully"}, OtherMastersTests.Click(screen, "Delete"))
+                Assert.Equal(0, OtherMastersTests.Rows("select 1 from tblclcdddocmast where cdoccode = 'NREGA'").Rows.Count)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>A code the master holds already is refused with the procedure's reason, and nothing is changed.</summary>
     <Fact>
     Public Sub DocumentMasterRefusesACodeItHolds()
