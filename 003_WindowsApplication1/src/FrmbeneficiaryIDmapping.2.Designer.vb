@@ -281,4 +281,22 @@ Partial Class FrmbeneficiaryIDmapping
 
     End Sub
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents lblExchange As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblBranchCode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDpID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDPcode As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkEntireBranchCode As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ctxtDpCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents btnSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents stcLabelController As DevExpress.XtraEditors.StyleController
+    Friend WithEvents btnExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblFirmnumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lefirm As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leExchange As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leGrDpId As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lebranchcode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
 End Class

@@ -305,4 +305,30 @@ Partial Class frmAccountMerging
 
     End Sub
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents ctxtpannumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmdrefresh As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grConAccMerging As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwAccMerging As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grVwClientList As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmdsave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ctxtnewaccount As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtoldaccount As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lefirm As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblfirm As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
+    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents CboReport As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tbPageAccMerging As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tbPageAccSpliting As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grConAccSpliting As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grVwAccSpliting As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
 End Class

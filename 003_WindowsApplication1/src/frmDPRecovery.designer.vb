@@ -12,7 +12,6 @@ Partial Class frmDPRecovery
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -542,40 +541,4 @@ Partial Class frmDPRecovery
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ImgBankMaster As DevExpress.Utils.ImageCollection
-    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
-    Friend WithEvents Bar2 As DevExpress.XtraBars.Bar
-    Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents stbarstatus As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents BarStaticItem2 As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents barStaticItemfrmInwardDate As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents BarStaticItem3 As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents stbarMaker As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents stcTextController As DevExpress.XtraEditors.StyleController
-    Friend WithEvents stcLabelController As DevExpress.XtraEditors.StyleController
-    Friend WithEvents CcmdxValidationProvider1 As CCMDXValidationProvider
-    Friend WithEvents grpClientDetails As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents ctxtClientName As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtUCCcode As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ctxtMobile As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ctxtPAN As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ctxtDOB As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ctxtGender As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ctxtUCCCategory As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ctxtEmailID As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents GrConDPdetails As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grvwDPdetails As DevExpress.XtraGrid.Views.Grid.GridView
 End Class

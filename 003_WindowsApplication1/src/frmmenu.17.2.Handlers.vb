@@ -34,30 +34,6 @@ Partial Public Class frmMenu
         mnuCddModification.Enabled = False
     End Sub
 
-    Private Sub mnuAccountMerging_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAccountMerging.ItemClick
-        Dim pnAction As String = "modifyaccount"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        ' Access to the merging screen is gated by the modifyaccount action code, not a code named
-        ' after merging.
-        frmAccountMerging.MdiParent = Me
-        frmAccountMerging.Show()
-        mnuAccountMerging.Enabled = False
-    End Sub
-
-    Private Sub mnuBeneficiaryIDMapping_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBeneficiaryIDMapping.ItemClick
-        Dim pnAction As String = "BENEIDMAPEDIT"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        FrmbeneficiaryIDmapping.MdiParent = Me
-        FrmbeneficiaryIDmapping.Show()
-        mnuBeneficiaryIDMapping.Enabled = False
-    End Sub
-
     End Sub
 
     Private Sub mnuNSDLPOAmod_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
@@ -88,18 +64,6 @@ Partial Public Class frmMenu
         ' Show comes last here, after all four items are disabled. Every other handler shows the
         ' form first.
         frmComRptLet.Show()
-    End Sub
-
-    Private Sub mnuDPRecoveryModule_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDPRecoveryModule.ItemClick
-        Dim pnAction As String = "DPRECOVERY"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        MainformDisplay()
-        frmDPRecovery.MdiParent = Me
-        frmDPRecovery.Show()
-        mnuDPRecoveryModule.Enabled = False
     End Sub
 
     End Sub

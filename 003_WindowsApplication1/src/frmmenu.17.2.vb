@@ -152,6 +152,19 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuAccountMerging_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuAccountMerging.ItemClick
+        Dim pnAction As String = "modifyaccount"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+        ' Access to the merging screen is gated by the modifyaccount action code, not a code named
+        ' after merging.
+        frmAccountMerging.MdiParent = Me
+        frmAccountMerging.Show()
+        mnuAccountMerging.Enabled = False
+    End Sub
+
     Private Sub mnuRptSHCILUcc_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptCALTENEXUcc.ItemClick
         ' New report instance per click, told apart only by its pnMenuIndex. The designer names this item
         ' (Common Report under SSL Reports) mnuRptCALTENEXUcc.
@@ -188,6 +201,17 @@ Partial Public Class frmMenu
         frmImpData.pcImpexpOption = "Import Insta BO ID"
         frmImpData.Show()
         mnuimpInstaBOID.Enabled = False
+    End Sub
+
+    Private Sub mnuBeneficiaryIDMapping_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBeneficiaryIDMapping.ItemClick
+        Dim pnAction As String = "BENEIDMAPEDIT"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+        FrmbeneficiaryIDmapping.MdiParent = Me
+        FrmbeneficiaryIDmapping.Show()
+        mnuBeneficiaryIDMapping.Enabled = False
     End Sub
 
     Private Sub mnucvlkradetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucvlkradetails.ItemClick
@@ -376,6 +400,18 @@ Partial Public Class frmMenu
         frmexpdata.pcImpExpOption = "Stamp Duty Export"
         frmexpdata.Show()
         mnuStampDutyExport.Enabled = False
+    End Sub
+
+    Private Sub mnuDPRecoveryModule_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDPRecoveryModule.ItemClick
+        Dim pnAction As String = "DPRECOVERY"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+        MainformDisplay()
+        frmDPRecovery.MdiParent = Me
+        frmDPRecovery.Show()
+        mnuDPRecoveryModule.Enabled = False
     End Sub
 
     Private Sub mnuUTIExportUIDDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTIExportUIDDetails.ItemClick
