@@ -147,3 +147,7 @@ INSERT INTO zensatro.tblldcldpdetails (ncommonclientnumber, cfirmnumber, cdpcode
 INSERT INTO ldbo.tblbeneficiarymaster VALUES
     ('1', '12010900', '00099001', 'CM POOL MARGIN', 'Y', 'CASH', 1, 0, 'NSE', 0),
     ('1', 'IN300214', '10099002', 'PLEDGE ACCOUNT', 'N', 'FO', 1, 0, 'BSE', 1);
+
+-- FATCA Details Modification (FrmFatcaModification): the UCC categories its builder's plain query (case 1) reads for the
+-- navigator and the three holders' UCC category look-ups.
+CREATE TABLE IF NOT EXISTS zensatro.fat_usercategorydtl_t (ucccategory varchar(10), description varchar(100));

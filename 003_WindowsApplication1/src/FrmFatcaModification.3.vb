@@ -11,7 +11,7 @@ Partial Public Class FrmFatcaModification
     Dim lgStr_Cl_Code As String
     Dim lgstr_benf_code As String
     Dim lgStr_Company_Code As String
-    Dim objModification As clsModification
+    Dim objModification As New clsModification
 
     Private Sub FillMaRKDetail(ByVal CLID As String)
         Try
@@ -49,7 +49,7 @@ Partial Public Class FrmFatcaModification
                     ctxtNsdlBoId.Text = Trim(dtMark.Rows(0)("pac_cl_id").ToString)
                     dtMark = Nothing
                     ' The PAN details load only when the account row was found.
-                    GetPANData(CLID)
+                    FillPANClientDetails(CLID)
                 End If
             End If
             objDatatable = Nothing

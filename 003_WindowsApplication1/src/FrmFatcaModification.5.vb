@@ -8,9 +8,9 @@ Imports TORVEDOR
 Partial Public Class FrmFatcaModification
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim CommFunc As LDcommonFunctions
+    Dim CommFunc As New LDcommonFunctions
     Dim PbLd As Double
-    Dim objclsModification As clsModification
+    Dim objclsModification As New clsModification
 
     Public Event FunSave As FunSaveEventHandler
     Public Event FunOk As FunOkEventHandler
@@ -189,12 +189,12 @@ Partial Public Class FrmFatcaModification
                 ' Clearing first stops values from the previous record from staying in fields the
                 ' new record leaves empty.
                 CommFunc.LD_ClearControls(Me)
-                LD_FetchCommonDetails(PbLd)
-                LD_Fatcadetails(PbLd)
+                FillMaRKDetail(PbLd)
+                FillFatcaModification(PbLd)
                 ' The UCC category lists are refilled only after the FATCA details have loaded.
-                FillFatcaUccCategory(UsrFATCADet1.leFatcaUccCategory)
-                FillFatcaUccCategory(UsrFATCADet1.leFatcaSHUccCategory)
-                FillFatcaUccCategory(UsrFATCADet1.leFatcaTHUccCategory)
+                FillUccCategoryLookup(UsrFATCADet1.leFatcaUccCategory)
+                FillUccCategoryLookup(UsrFATCADet1.leFatcaSHUccCategory)
+                FillUccCategoryLookup(UsrFATCADet1.leFatcaTHUccCategory)
                 Me.DnFillDisplay.Position = UserSearchForm.pnNetPosition
             End If
             ' Transmit stays off after every search, whether or not a record was loaded.
@@ -230,11 +230,11 @@ Partial Public Class FrmFatcaModification
                             , PbFinYear)
             Dim lcBrowRetString As String = objclserror_FunBrowse.GetRecord(lcQueryBro, PbFinYear)
             If lcBrowRetString <> "" Then
-                LD_FetchCommonDetails(lcBrowRetString)
-                LD_Fatcadetails(lcBrowRetString)
-                FillFatcaUccCategory(UsrFATCADet1.leFatcaUccCategory)
-                FillFatcaUccCategory(UsrFATCADet1.leFatcaSHUccCategory)
-                FillFatcaUccCategory(UsrFATCADet1.leFatcaTHUccCategory)
+                FillMaRKDetail(lcBrowRetString)
+                FillFatcaModification(lcBrowRetString)
+                FillUccCategoryLookup(UsrFATCADet1.leFatcaUccCategory)
+                FillUccCategoryLookup(UsrFATCADet1.leFatcaSHUccCategory)
+                FillUccCategoryLookup(UsrFATCADet1.leFatcaTHUccCategory)
                 ' Each of the twelve proof-of-identity lookups is filled on its own, four each for
                 ' the main holder, SH and TH.
                 FillFatcaIDproof(UsrFATCADet1.leFatcaIDProof1)

@@ -17,8 +17,8 @@ Imports DevExpress.XtraEditors.Filtering.Templates
 Partial Public Class FrmFatcaModification
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private ptoolbar As LDToolBar
-    Dim LD As LDcommonFunctions
+    Private ptoolbar As New LDToolBar
+    Dim LD As New LDcommonFunctions
     Dim svUpdateField As String
     Dim Mode As String
 

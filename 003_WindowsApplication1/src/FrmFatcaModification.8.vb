@@ -10,8 +10,8 @@ Imports DevExpress.XtraEditors.Repository
 Partial Public Class FrmFatcaModification
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private mcLDToolbar As LDToolBar
-    Private mcCommonFunctions As LDcommonFunctions
+    Private mcLDToolbar As New LDToolBar
+    Private mcCommonFunctions As New LDcommonFunctions
     Private mcBindingTable As DataTable
     Private mcBlnView As Boolean
     Private mcComCLNo As Double
@@ -20,7 +20,7 @@ Partial Public Class FrmFatcaModification
     Private mcAccNo As String
     Private mcDopID As String
     Private mcSheetName As String
-    Private mcclsModification As TORVEDOR.clsModification
+    Private mcclsModification As New TORVEDOR.clsModification
 
     ''' <summary>
     ''' Save path. The sheet file in gcExportPath must exist, or the method returns silently with
@@ -258,9 +258,9 @@ Partial Public Class FrmFatcaModification
             ' The navigator position is saved before reloading and restored after, so the same
             ' record stays selected.
             mcFatcaModificationIndex = Me.DnFillDisplay.Position
-            FillDisplayData()
+            funcLoadTableNames()
             Me.DnFillDisplay.Position = mcFatcaModificationIndex
-            DisplayClientDetails(mcClientIndex)
+            DisplayRecord(mcClientIndex)
             Me.DnFillDisplay.Enabled = True
             Me.cmdTransmit.Enabled = True
         Catch GenExcp As Exception
@@ -304,7 +304,7 @@ Partial Public Class FrmFatcaModification
                     Exit Sub
                 End If
                 mcComCLNo = frmQuickSearch.mccomclno
-                DisplayClientDetails(mcComCLNo)
+                DisplayRecord(mcComCLNo)
                 ' All three category lookups are reloaded for the account in mcAccNo.
                 FillUccCategoryLookup(UsrFATCADet1.leFatcaUccCategory)
                 FillUccCategoryLookup(UsrFATCADet1.leFatcaSHUccCategory)

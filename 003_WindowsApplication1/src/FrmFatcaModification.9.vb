@@ -12,7 +12,7 @@ Partial Public Class FrmFatcaModification
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private strBranchCode As String
-    Private clsMod As clsModification
+    Private clsMod As New clsModification
 
 #Region "Modification details fill"
 

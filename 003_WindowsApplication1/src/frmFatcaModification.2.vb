@@ -3,11 +3,11 @@ Option Compare Text
 Partial Public Class FrmFatcaModification
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim clsToolBar As LDToolBar
-    Dim clsCommonFunctions As LDcommonFunctions
+    Dim clsToolBar As New LDToolBar
+    Dim clsCommonFunctions As New LDcommonFunctions
     Dim dttable As DataTable
     Dim isDataLoaded As Boolean
-    Dim objsession As TORVEDOR.clsModification
+    Dim objsession As New TORVEDOR.clsModification
 
     Private Sub FrmFatcaModificationDetails_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
@@ -67,16 +67,16 @@ Partial Public Class FrmFatcaModification
 
             funcLoadTableNames()
             'set account type discription in list edit autoload
-            Me.funcFillAccountType(UsrFATCADet1.leFatcaUccCategory)
-            Me.funcFillAccountType(UsrFATCADet1.leFatcaSHUccCategory)
-            Me.funcFillAccountType(UsrFATCADet1.leFatcaTHUccCategory)
+            Me.FillUccCategoryLookup(UsrFATCADet1.leFatcaUccCategory)
+            Me.FillUccCategoryLookup(UsrFATCADet1.leFatcaSHUccCategory)
+            Me.FillUccCategoryLookup(UsrFATCADet1.leFatcaTHUccCategory)
             Me.UsrFATCADet1.tabFatcaDetails.SelectedTabPageIndex = 0
             WaitForm.Instance.Visible = False
 
             ' Only the key in the first column is passed on. An empty result leaves the form
             ' blank.
             If dttable.Rows.Count > 0 Then
-                Me.DisplayData(dttable.Rows(0)(0).ToString())
+                Me.DisplayRecord(dttable.Rows(0)(0).ToString())
             End If
 
             'Made changes in pan specific modify screen

@@ -20,18 +20,6 @@ Partial Public Class frmMenu
         mnuCDDDocMaster.Enabled = True
     End Sub
 
-    Private Sub mnuFATCAModification_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFATCAModification.ItemClick
-        Dim lcMenuName As String = "FATCADETAILUPDATION"
-        Dim lcSpecname As String = ""
-
-        If Not Checkrole(lcMenuName, lcSpecname) Then
-            Exit Sub
-        End If
-        FrmFatcaModification.MdiParent = Me
-        FrmFatcaModification.Show()
-        mnuFATCAModification.Enabled = False
-    End Sub
-
     Private Sub mnuMailMergeMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuMailMergeMaster.ItemClick
         ' The item is not disabled, so repeated clicks call Show again on the one default
         ' instance.

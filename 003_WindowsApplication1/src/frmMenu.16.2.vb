@@ -480,6 +480,18 @@ Partial Public Class frmMenu
         mnuFATCAdetailsExp.Enabled = False
     End Sub
 
+    Private Sub mnuFATCAModification_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuFATCAModification.ItemClick
+        Dim lcMenuName As String = "FATCADETAILUPDATION"
+        Dim lcSpecname As String = ""
+
+        If Not Checkrole(lcMenuName, lcSpecname) Then
+            Exit Sub
+        End If
+        FrmFatcaModification.MdiParent = Me
+        FrmFatcaModification.Show()
+        mnuFATCAModification.Enabled = False
+    End Sub
+
     Private Sub mnuDalvezoBulkImp_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoBulkImp.ItemClick
         MainformDisplay()
         ' frmRgrBulkimpdata is opened without a role check. Its option is set before Show.

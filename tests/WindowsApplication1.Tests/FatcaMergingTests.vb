@@ -30,8 +30,12 @@ Public Class FatcaMergingTests
     <InlineData("mnuAccountMerging", "frmAccountMerging")>
     <InlineData("mnuBeneficiaryIDMapping", "FrmbeneficiaryIDmapping")>
     <InlineData("mnuDPRecoveryModule", "frmDPRecovery")>
+    <InlineData("mnuFATCAModification", "FrmFatcaModification")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
-        Dim opened = OtherMastersTests.Opened(item, screen)
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
+        Assert.Empty(OtherMastersTests.Doing(Sub() button.PerformClick()))
+        Dim opened = (Screen:=menu.MdiChildren.Single(Function(f) f.GetType().Name = screen AndAlso Not f.IsDisposed), Button:=button)
         Try
             Assert.True(opened.Screen.Visible)
             Assert.False(opened.Button.Enabled)
