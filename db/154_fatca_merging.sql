@@ -130,23 +130,28 @@ BEGIN
 END $$;
 
 -- One client with two accounts of PAN ABCPM1540K: 15401, trading in firm 1, and 15402, CDSL, whose two DP accounts
--- carry POA and wait for recovery; and the firm's two beneficiary accounts.
+-- carry POA and wait for recovery; 15403, whose POA account waits too; and the firm's two beneficiary accounts.
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, ccommonbranchcode) VALUES
-    (15401, 'AM15401', 'RAVI MEHTA', 1, 'HO'), (15402, 'AM15402', 'RAVI MEHTA', 2, 'HO');
+    (15401, 'AM15401', 'RAVI MEHTA', 1, 'HO'), (15402, 'AM15402', 'RAVI MEHTA', 2, 'HO'), (15403, 'DR15403', 'ANITA RAO', 2, 'HO');
 INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber, cmobilenumber, cemailaddress, ddateofbirth) VALUES
     (15401, 'ABCPM1540K', '9820015401', 'ravi@example.com', DATE '1980-05-14'),
-    (15402, 'ABCPM1540K', '9820015401', 'ravi@example.com', DATE '1980-05-14');
+    (15402, 'ABCPM1540K', '9820015401', 'ravi@example.com', DATE '1980-05-14'),
+    (15403, 'ABCPR1540L', '9820015403', 'anita@example.com', DATE '1985-11-02');
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cfirmnumber, cbranchcode, cowncode, cterminalid, cgender) VALUES
-    (15401, '1', 'HO', 'RM15401', 'UCC15401', 'M'), (15402, '2', 'HO', 'RM15402', 'UCC15402', 'M');
+    (15401, '1', 'HO', 'RM15401', 'UCC15401', 'M'), (15402, '2', 'HO', 'RM15402', 'UCC15402', 'M'),
+    (15403, '2', 'HO', 'AR15403', 'UCC15403', 'F');
 INSERT INTO zensatro.tblldclcontactinfo (ncommonclientnumber, cfirmnumber, cactiveclient) VALUES (15401, '1', 'Y');
 INSERT INTO zensatro.tblldclcostinfo (ncommonclientnumber, cstatus) VALUES (15401, 'A');
 INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber, cclientboid, ccdslstatus) VALUES (15402, '1201090000015402', 'A');
-INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cuccclientcategory) VALUES (15402, '2', 'INDIVIDUAL');
+INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cuccclientcategory) VALUES (15402, '2', 'INDIVIDUAL'),
+    (15403, '2', 'INDIVIDUAL');
 INSERT INTO zensatro.tblldcldpdetails (ncommonclientnumber, cfirmnumber, cdpcode, cdpid, cpoagiven, cdefault, namount) VALUES
-    (15402, '2', '00015402', '12010900', 'Y', 'Y', 1500), (15402, '2', '10015402', 'IN300214', 'Y', 'N', 700);
+    (15402, '2', '00015402', '12010900', 'Y', 'Y', 1500), (15402, '2', '10015402', 'IN300214', 'Y', 'N', 700),
+    (15403, '2', '00015403', '12010900', 'Y', 'Y', 300);
 INSERT INTO ldbo.tblbeneficiarymaster VALUES
     ('1', '12010900', '00099001', 'CM POOL MARGIN', 'Y', 'CASH', 1, 0, 'NSE', 0),
-    ('1', 'IN300214', '10099002', 'PLEDGE ACCOUNT', 'N', 'FO', 1, 0, 'BSE', 1);
+    ('1', 'IN300214', '10099002', 'PLEDGE ACCOUNT', 'N', 'FO', 1, 0, 'BSE', 1),
+    ('1', 'IN30021', '1009', 'OLD ACCOUNT', 'N', 'FO', 1, 0, 'BSE', 0);
 
 -- FATCA Details Modification (FrmFatcaModification): the UCC categories its builder's plain query (case 1) reads for the
 -- navigator and the three holders' UCC category look-ups.

@@ -73,14 +73,18 @@ Public Class FatcaMergingTests
             Assert.Equal({"15402"}, Cells(Control(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwAccSpliting"), "ncommonclientnumber"))
             Assert.Equal({"Do You Want To Save", "Account 15401 split from 15402"}, Press(screen, "cmdsave"))
             Assert.Equal("RM15401", CStr(OtherMastersTests.Rows("select cowncode from tblldcldetails where ncommonclientnumber = 15401").Rows(0)(0)))
+            Assert.Equal({"Do You Want To Exit"}, Press(screen, "cmdExit"))
+            Assert.False(screen.Visible)
+            Assert.True(opened.Button.Enabled)
         Finally
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
 
     ''' <summary>
-    ''' Beneficiary ID Mapping: Save refuses a missing exchange; with exchange, firm and the firm's DP id chosen (its DP
-    ''' code follows from it) Save maps them for all branches (sp_benidmappingccm).
+    ''' Beneficiary ID Mapping: Save refuses a missing exchange; a DP id whose id and code are not 8 and 8 characters is
+    ''' refused; with exchange, firm and the firm's DP id chosen (its DP code follows from it) Save maps them for all
+    ''' branches (sp_benidmappingccm), and with Entire Branch unticked for the branch chosen.
     ''' </summary>
     <Fact>
     Public Sub BeneficiaryIdMappingMapsTheFirmsDpId()
@@ -93,12 +97,20 @@ Public Class FatcaMergingTests
             firm.EditValue = "1"
             Assert.Empty(Leave(firm))
             Dim dpid = Control(Of DevExpress.XtraEditors.GridLookUpEdit)(screen, "leGrDpId")
+            dpid.EditValue = "IN300211009"
+            Assert.Equal({"Invalid DP Details"}, Leave(dpid))
             dpid.EditValue = "1201090000099001"
             Assert.Empty(Leave(dpid))
             Assert.Equal("00099001", Control(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtDpCode").Text)
             Assert.Equal({"Do You Want To Save", "Beneficiary ID mapped"}, Press(screen, "btnSave"))
             Dim saved = OtherMastersTests.Rows("select cexchangecode, cdpid, cdpcode, cbranchcode from tblbenidmapping where cfirmnumber = '1'")
             Assert.Equal({"NSE", "12010900", "00099001", ""}, saved.Rows(0).ItemArray.Select(Function(v) Convert.ToString(v)))
+            Control(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEntireBranchCode").Checked = False
+            Control(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lebranchcode").EditValue = "MUM"
+            Assert.Equal({"Do You Want To Save", "Beneficiary ID mapped"}, Press(screen, "btnSave"))
+            Assert.Equal({"", "MUM"}, OtherMastersTests.Rows("select cbranchcode from tblbenidmapping where cfirmnumber = '1' order by 1").Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r(0))))
+            Assert.Equal({"Do You Want To Exit"}, Press(screen, "btnExit"))
+            Assert.True(opened.Button.Enabled)
         Finally
             OtherMastersTests.Leave(opened)
         End Try
@@ -122,8 +134,31 @@ Public Class FatcaMergingTests
             Assert.Equal({"1 DP account(s) marked recovered"}, OtherMastersTests.Click(screen, "Save"))
             Assert.Equal({"10015402"}, Cells(grid, "CDPCODE"))
             Assert.Equal("Y", CStr(OtherMastersTests.Rows("select cdprecoveryflag from tblldcldpdetails where cdpcode = '00015402'").Rows(0)(0)))
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Click(screen, "Exit"))
+            Assert.True(opened.Button.Enabled)
         Finally
             OtherMastersTests.Leave(opened)
         End Try
+    End Sub
+
+    ''' <summary>On a Branch login DP Recovery finds the client and saves the ticked account through the service's host.</summary>
+    <Fact>
+    Public Sub DpRecoverySavesThroughTheServiceOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuDPRecoveryModule", "frmDPRecovery", branch:=True)
+                Assert.Equal({"Browse : DP Recovery Details"}, OtherMastersTests.Click(opened.Screen, "Browse", pick:="UCC15403"))
+                Dim grid = Control(Of DevExpress.XtraGrid.Views.Grid.GridView)(opened.Screen, "grvwDPdetails")
+                Assert.Equal({"00015403"}, Cells(grid, "CDPCODE"))
+                grid.SetRowCellValue(0, "CUPDATE", 1D)
+                Assert.Equal({"1 DP account(s) marked recovered"}, OtherMastersTests.Click(opened.Screen, "Save"))
+                Assert.Equal("Y", CStr(OtherMastersTests.Rows("select cdprecoveryflag from tblldcldpdetails where cdpcode = '00015403'").Rows(0)(0)))
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
     End Sub
 End Class
