@@ -1,5 +1,13 @@
--- Account Merging (frmAccountMerging), Beneficiary ID Mapping (FrmbeneficiaryIDmapping) and DP Recovery
--- (frmDPRecovery), issue 30: the columns, back-office list and procedures their SQL names.
+-- FATCA Details Modification (FrmFatcaModification), Account Merging (frmAccountMerging), Beneficiary ID Mapping
+-- (FrmbeneficiaryIDmapping) and DP Recovery (frmDPRecovery), issue 30: the roles their menu items check, the columns,
+-- back-office list and procedures their SQL names.
+
+-- The roles the four menu items check (Checkrole), each on its menu row; the seeded user holds them through DBA.
+INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, nmenuindex, croletype) VALUES
+(1541, 'FATCADETAILUPDATION', 'FATCA Details Updation', 209, 'EDIT'),
+(1542, 'MODIFYACCOUNT', 'Account Merging', 214, 'EDIT'),
+(1543, 'BENEIDMAPEDIT', 'Beneficiary ID Mapping', 215, 'EDIT'),
+(1544, 'DPRECOVERY', 'DP Recovery', 218, 'EDIT');
 
 -- DP Recovery lists a client's DP accounts that are not deleted, carry POA and are not yet recovered, with the amount
 -- and the recovery date (kept as the dd/mm/yyyy text the screen reads back through to_date).
