@@ -37,17 +37,17 @@ Partial Public Class frmPOAmodification
     ''' Each event's signature is fixed by its handler delegate type, so every subscriber must match
     ''' that delegate exactly.
     ''' </summary>
-    Public Event frmEdit As frmEditEventHandler
+    Private Event frmEdit As frmEditEventHandler
 
-    Public Event frmRefresh As frmRefreshEventHandler
+    Private Event frmRefresh As frmRefreshEventHandler
 
-    Public Event frmSave As frmSaveEventHandler
+    Private Event frmSave As frmSaveEventHandler
 
-    Public Event frmBrowse As frmBrowseEventHandler
+    Private Event frmBrowse As frmBrowseEventHandler
 
-    Public Event frmExit As frmExitEventHandler
+    Private Event frmExit As frmExitEventHandler
 
-    Public Event frmFind As frmFindEventHandler
+    Private Event frmFind As frmFindEventHandler
 #End Region
 
 
@@ -68,7 +68,6 @@ Partial Public Class frmPOAmodification
 #End Region
 
 
-    Dim mbdummyrecord As Boolean
 
 
 End Class

@@ -46,7 +46,6 @@ Partial Public Class frmPOAmodification
 
     Dim str As String = ""
     Dim isshown As Boolean = False
-    Dim mbdummyrecord = False
 
     Public Sub New()
         ' The wait indicator is raised before InitializeComponent so that it covers the designer's

@@ -1,4 +1,3 @@
-<Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmPOAmodification
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails

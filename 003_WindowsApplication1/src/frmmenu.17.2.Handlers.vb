@@ -8,20 +8,6 @@ Imports DevExpress.XtraSplashScreen
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuPOAmodification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPOAmodification.ItemClick
-        Dim pnAction As String = "POAMODIFICATION"
-        Dim pnReason As String = ""
-        ' When Checkrole returns False the handler leaves before anything is attached, shown or
-        ' disabled. The item therefore stays enabled and can be tried again. pnReason goes in as
-        ' an empty string.
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-        frmPOAmodification.MdiParent = Me
-        frmPOAmodification.Show()
-        mnuPOAmodification.Enabled = False
-    End Sub
-
     Private Sub mnuInstitutionalClient_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstitutionalClient.ItemClick
         frmInstitutionalClient.MdiParent = Me
         frmInstitutionalClient.Show()

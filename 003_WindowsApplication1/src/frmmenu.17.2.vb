@@ -25,6 +25,20 @@ Partial Public Class frmMenu
         mnuPortfolioMaster.Enabled = False
     End Sub
 
+    Private Sub mnuPOAmodification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPOAmodification.ItemClick
+        Dim pnAction As String = "POAMODIFICATION"
+        Dim pnReason As String = ""
+        ' When Checkrole returns False the handler leaves before anything is attached, shown or
+        ' disabled. The item therefore stays enabled and can be tried again. pnReason goes in as
+        ' an empty string.
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+        frmPOAmodification.MdiParent = Me
+        frmPOAmodification.Show()
+        mnuPOAmodification.Enabled = False
+    End Sub
+
     Private Sub mnuSTCIwmsReport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSTCIwmsReport.ItemClick
         frmSTCIwmsReport.MdiParent = Me
         frmSTCIwmsReport.Show()
