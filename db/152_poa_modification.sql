@@ -83,7 +83,7 @@ BEGIN
   oresult := '99Record Updated Successfully';
 END $$;
 
--- Transmit: the client's saved POA changes go to CDSL; a master POA whose deletion was saved (upload status D) is
+-- Transmit: the client's saved POA changes go to CDSL; a master POA saved as ticked for deletion (POA status D) is
 -- then deleted. A client without a CDSL BO id can't be transmitted.
 CREATE SCHEMA IF NOT EXISTS pk_cdslmodifytransmit;
 GRANT USAGE ON SCHEMA pk_cdslmodifytransmit TO dba;
@@ -98,6 +98,6 @@ BEGIN
     RETURN;
   END IF;
   UPDATE zensatro.tblcdslbopoaholder SET cdeleteflag = 'Y'
-  WHERE ncommonclientnumber = incommonclientnumber AND ccdslstatus = 'D' AND cdeleteflag <> 'Y';
+  WHERE ncommonclientnumber = incommonclientnumber AND cpoastatus = 'D' AND cdeleteflag <> 'Y';
   oresult := '99';
 END $$;

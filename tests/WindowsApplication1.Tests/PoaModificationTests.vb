@@ -22,6 +22,24 @@ Public Class PoaModificationTests
         Return Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, column)).Trim()).ToArray()
     End Function
 
+    ''' <summary>Moves the grid's focus from one column to another on the focused row, as the user tabs through it.</summary>
+    Private Shared Sub Tab(view As DevExpress.XtraGrid.Views.Grid.GridView, fromColumn As String, toColumn As String)
+        view.FocusedColumn = view.Columns(fromColumn)
+        view.FocusedColumn = view.Columns(toColumn)
+    End Sub
+
+    ''' <summary>The client's master POAs in the database (holder, master POA, POA status, upload status, remarks), not deleted.</summary>
+    Private Shared Function SavedPoas() As String()
+        Return OtherMastersTests.Rows("SELECT nholder, cmasterpoaid, cpoastatus, ccdslstatus, cremarks FROM tblcdslbopoaholder WHERE ncommonclientnumber = 15201 AND cdeleteflag <> 'Y' ORDER BY nholder").
+            Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) CStr(If(IsDBNull(v), "", v)).Trim()))).ToArray()
+    End Function
+
+    Private Shared Sub ResetClient()
+        ReportsTests.Execute("DELETE FROM zensatro.tblcdslbopoaholder WHERE ncommonclientnumber = 15201")
+        ReportsTests.Execute("INSERT INTO zensatro.tblcdslbopoaholder (ncommonclientnumber, nholder, cmasterpoaid, cpoaid, cpoatooperateaccount, cgpabpaflag, dpoasetupdate, deffectivefromdate, cpoastatus, cremarks, ccdslstatus) VALUES (15201, 1, '2201000000000001', '1234567800015201', 'Y', 'B', DATE '2024-04-01', DATE '2024-04-01', 'N', 'POA GIVEN', 'S')")
+        ReportsTests.Execute("UPDATE zensatro.tblcdslcldetails SET ccdslstatus = 'A' WHERE ncommonclientnumber = 15201")
+    End Sub
+
     ''' <summary>The screen opened from its menu item, with client POA15201 picked in Browse.</summary>
     Private Shared Function OpenedWithClient() As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
         Dim opened = OtherMastersTests.Opened("mnuPOAmodification", "frmPOAmodification")
@@ -50,5 +68,41 @@ Public Class PoaModificationTests
         Finally
             OtherMastersTests.Leave(opened)
         End Try
+    End Sub
+
+    ''' <summary>Edit, then a master POA assigned to the second holder in a new grid row (its POA fields filled as the
+    ''' master POA column is left), saved through the file sent by FTP and the save procedure, and read back.</summary>
+    <Fact>
+    Public Sub EditAssignsAMasterPoaToTheSecondHolderAndSaves()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = OpenedWithClient()
+            Dim screen = opened.Screen
+            Try
+                Assert.Empty(OtherMastersTests.Click(screen, "Edit"))
+                ' The cursor is in the POA id, which the user leaves.
+                Assert.Empty(OtherMastersTests.Doing(Sub() screen.GetType().GetMethod("ctxtcdslpoaid_Validated", Any).Invoke(screen, {Field(screen, "ctxtcdslpoaid"), EventArgs.Empty})))
+                Dim poa = Grid(screen, "grvwcdslmasterpoa")
+                Assert.True(poa.OptionsBehavior.Editable)
+                Tab(poa, "CCDSLSTATUS", "DEL")
+                Assert.Equal(2, poa.RowCount)
+                poa.SetRowCellValue(1, "NHOLDER", 2)
+                poa.FocusedColumn = poa.Columns("CMASTERPOAID")
+                poa.SetRowCellValue(1, "CMASTERPOAID", "2201000000000002")
+                Assert.Empty(OtherMastersTests.Doing(Sub() poa.FocusedColumn = poa.Columns("CPOAID")))
+                Assert.Equal({"1234567800015201", "Y", "B", "N"}, {"CPOAID", "CPOATOOPERATEACCOUNT", "CGPABPAFLAG", "CPOASTATUS"}.Select(Function(c) CStr(poa.GetRowCellValue(1, c))))
+                poa.SetRowCellValue(1, "DEFFECTIVEFROMDATE", Today.ToString("dd/MM/yyyy"))
+                poa.SetRowCellValue(1, "CREMARKS", "SECOND HOLDER POA")
+                poa.SetRowCellValue(1, "CCDSLSTATUS", "Setup")
+                Dim saved = OtherMastersTests.Click(screen, "Save")
+                Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, saved)
+                Assert.Single(ftp.Received, Function(f) f.StartsWith("Cdslbopoa"))
+                Assert.Equal({"1|2201000000000001|N|S|POA GIVEN", "2|2201000000000002|N|S|SECOND HOLDER POA"}, SavedPoas())
+                Assert.Equal({"2201000000000001", "2201000000000002"}, Cells(poa, "CMASTERPOAID").OrderBy(Function(x) x))
+                Assert.False(poa.OptionsBehavior.Editable)
+            Finally
+                OtherMastersTests.Leave(opened)
+                ResetClient()
+            End Try
+        End Using
     End Sub
 End Class
