@@ -41,8 +41,9 @@ Public Class PoaModificationTests
     End Sub
 
     ''' <summary>The screen opened from its menu item, with client POA15201 picked in Browse.</summary>
-    Private Shared Function OpenedWithClient() As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
+    Private Shared Function OpenedWithClient(Optional setup As String = Nothing) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
         Dim opened = OtherMastersTests.Opened("mnuPOAmodification", "frmPOAmodification")
+        If setup IsNot Nothing Then ReportsTests.Execute(setup)
         Assert.Equal({"Browse : POA Modification"}, OtherMastersTests.Click(opened.Screen, "Browse", pick:="POA15201"))
         Return opened
     End Function
@@ -99,6 +100,38 @@ Public Class PoaModificationTests
                 Assert.Equal({"1|2201000000000001|N|S|POA GIVEN", "2|2201000000000002|N|S|SECOND HOLDER POA"}, SavedPoas())
                 Assert.Equal({"2201000000000001", "2201000000000002"}, Cells(poa, "CMASTERPOAID").OrderBy(Function(x) x))
                 Assert.False(poa.OptionsBehavior.Editable)
+            Finally
+                OtherMastersTests.Leave(opened)
+                ResetClient()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>A master POA set to D (deleted) and saved stays until Transmit, which sends the client's POA changes to
+    ''' CDSL after its question and deletes it.</summary>
+    <Fact>
+    Public Sub TransmitDeletesTheMasterPoaSavedAsDeleted()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = OpenedWithClient("INSERT INTO zensatro.tblcdslbopoaholder (ncommonclientnumber, nholder, cmasterpoaid, cpoaid, cpoatooperateaccount, cgpabpaflag, dpoasetupdate, deffectivefromdate, cpoastatus, cremarks, ccdslstatus) VALUES (15201, 2, '2201000000000002', '1234567800015201', 'Y', 'B', DATE '2024-04-01', DATE '2024-04-01', 'N', 'SECOND HOLDER POA', 'S')")
+            Dim screen = opened.Screen
+            Try
+                Dim transmit = CType(Field(screen, "btnTransmitInLD"), Control)
+                Assert.False(transmit.Enabled)
+                OtherMastersTests.Click(screen, "Edit")
+                OtherMastersTests.Doing(Sub() screen.GetType().GetMethod("ctxtcdslpoaid_Validated", Any).Invoke(screen, {Field(screen, "ctxtcdslpoaid"), EventArgs.Empty}))
+                Dim poa = Grid(screen, "grvwcdslmasterpoa")
+                Dim row = Array.IndexOf(Cells(poa, "CMASTERPOAID"), "2201000000000002")
+                poa.FocusedRowHandle = row
+                poa.FocusedColumn = poa.Columns("CPOASTATUS")
+                poa.SetRowCellValue(row, "CPOASTATUS", "D")
+                poa.SetRowCellValue(row, "CCDSLSTATUS", "Delete")
+                Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, OtherMastersTests.Click(screen, "Save"))
+                Assert.Equal({"1|2201000000000001|N|S|POA GIVEN", "2|2201000000000002|D|D|SECOND HOLDER POA"}, SavedPoas())
+
+                Assert.True(transmit.Enabled)
+                Assert.Equal({"Do You Want To Transmit In CDSL", "Transmitted Sucessfully"}, OtherMastersTests.Doing(Sub() CType(transmit, Button).PerformClick()))
+                Assert.Equal({"1|2201000000000001|N|S|POA GIVEN"}, SavedPoas())
+                Assert.False(transmit.Enabled)
             Finally
                 OtherMastersTests.Leave(opened)
                 ResetClient()
