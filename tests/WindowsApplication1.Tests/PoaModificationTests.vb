@@ -138,4 +138,55 @@ Public Class PoaModificationTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>The screen's refusals: Edit with no client shown; Save of a master POA without its remark (nothing sent or
+    ''' saved); Escape, which clears the edit after its question; Transmit of a client whose CDSL account is closed.</summary>
+    <Fact>
+    Public Sub EditSaveAndTransmitRefuseWhatTheyCannotTake()
+        Using ftp As New AdminUtilitiesTests.FtpReceiver()
+            Dim opened = OtherMastersTests.Opened("mnuPOAmodification", "frmPOAmodification")
+            Dim screen = opened.Screen
+            Try
+                Assert.Equal({"Nothing to Edit"}, OtherMastersTests.Click(screen, "Edit"))
+                ReportsTests.Execute("UPDATE zensatro.tblcdslcldetails SET ccdslstatus = 'C' WHERE ncommonclientnumber = 15201")
+                OtherMastersTests.Click(screen, "Browse", pick:="POA15201")
+                OtherMastersTests.Click(screen, "Edit")
+                OtherMastersTests.Doing(Sub() screen.GetType().GetMethod("ctxtcdslpoaid_Validated", Any).Invoke(screen, {Field(screen, "ctxtcdslpoaid"), EventArgs.Empty}))
+                Dim poa = Grid(screen, "grvwcdslmasterpoa")
+                Tab(poa, "CCDSLSTATUS", "DEL")
+                poa.SetRowCellValue(1, "NHOLDER", 2)
+                poa.FocusedColumn = poa.Columns("CMASTERPOAID")
+                poa.SetRowCellValue(1, "CMASTERPOAID", "2201000000000002")
+                OtherMastersTests.Doing(Sub() poa.FocusedColumn = poa.Columns("CPOAID"))
+                poa.SetRowCellValue(1, "DEFFECTIVEFROMDATE", Today.ToString("dd/MM/yyyy"))
+                poa.SetRowCellValue(1, "CCDSLSTATUS", "Setup")
+                Assert.Equal({"CDSL POA Remark cannot be left blank"}, OtherMastersTests.Click(screen, "Save"))
+                Assert.Empty(ftp.Received)
+                Assert.Equal({"1|2201000000000001|N|S|POA GIVEN"}, SavedPoas())
+
+                Assert.Equal({"Clear Form Details"}, OtherMastersTests.Doing(Sub() screen.GetType().GetMethod("frmPOAmodification_KeyDown", Any).Invoke(screen, {screen, New KeyEventArgs(Keys.Escape)})))
+                Assert.False(poa.OptionsBehavior.Editable)
+                Assert.Equal({"2201000000000001"}, Cells(poa, "CMASTERPOAID"))
+                Dim transmit = CType(Field(screen, "btnTransmitInLD"), Button)
+                Assert.Equal({"Can Not Transmit to CDSL , Status is Closed"}, OtherMastersTests.Doing(Sub() transmit.PerformClick()))
+            Finally
+                OtherMastersTests.Leave(opened)
+                ResetClient()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Exit asks and, on Yes, closes the screen and gives its menu item back.</summary>
+    <Fact>
+    Public Sub ExitClosesTheScreenAfterItsQuestion()
+        Dim opened = OtherMastersTests.Opened("mnuPOAmodification", "frmPOAmodification")
+        Try
+            Assert.False(opened.Button.Enabled)
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Click(opened.Screen, "Exit"))
+            Assert.True(opened.Screen.IsDisposed)
+            Assert.True(opened.Button.Enabled)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
