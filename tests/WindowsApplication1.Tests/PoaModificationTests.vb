@@ -41,18 +41,22 @@ Public Class PoaModificationTests
     End Sub
 
     ''' <summary>The screen opened from its menu item, with client POA15201 picked in Browse.</summary>
-    Private Shared Function OpenedWithClient(Optional setup As String = Nothing) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
-        Dim opened = OtherMastersTests.Opened("mnuPOAmodification", "frmPOAmodification")
+    Private Shared Function OpenedWithClient(Optional setup As String = Nothing, Optional branch As Boolean = False) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
+        Dim opened = OtherMastersTests.Opened("mnuPOAmodification", "frmPOAmodification", branch)
         If setup IsNot Nothing Then ReportsTests.Execute(setup)
         Assert.Equal({"Browse : POA Modification"}, OtherMastersTests.Click(opened.Screen, "Browse", pick:="POA15201"))
         Return opened
     End Function
 
     ''' <summary>Browse lists the transmitted depository clients and shows the one picked: its details, its holders with
-    ''' their master POAs, the POA fields of the first assignment and that master POA's signature.</summary>
-    <Fact>
-    Public Sub BrowseShowsTheClientsPoaDetails()
-        Dim opened = OpenedWithClient()
+    ''' their master POAs, the POA fields of the first assignment and that master POA's signature; on a Branch login
+    ''' through the service's host too.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub BrowseShowsTheClientsPoaDetails(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim opened = OpenedWithClient(branch:=branch)
         Dim screen = opened.Screen
         Try
             Assert.Equal({"POA15201", "KAVITA JOSHI", "1234567800015201", "1234567800015201"},
@@ -68,6 +72,11 @@ Public Class PoaModificationTests
             Assert.Equal(Drawing.Color.Red.ToArgb(), New Drawing.Bitmap(sign.Image).GetPixel(0, 0).ToArgb())
         Finally
             OtherMastersTests.Leave(opened)
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            If host IsNot Nothing Then
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                host.Dispose()
+            End If
         End Try
     End Sub
 
@@ -107,7 +116,7 @@ Public Class PoaModificationTests
         End Using
     End Sub
 
-    ''' <summary>A master POA set to D (deleted) and saved stays until Transmit, which sends the client's POA changes to
+    ''' <summary>A master POA whose DEL is ticked (POA status D) and saved stays until Transmit, which sends the client's POA changes to
     ''' CDSL after its question and deletes it.</summary>
     <Fact>
     Public Sub TransmitDeletesTheMasterPoaSavedAsDeleted()
@@ -121,9 +130,12 @@ Public Class PoaModificationTests
                 OtherMastersTests.Doing(Sub() screen.GetType().GetMethod("ctxtcdslpoaid_Validated", Any).Invoke(screen, {Field(screen, "ctxtcdslpoaid"), EventArgs.Empty}))
                 Dim poa = Grid(screen, "grvwcdslmasterpoa")
                 Dim row = Array.IndexOf(Cells(poa, "CMASTERPOAID"), "2201000000000002")
-                poa.FocusedRowHandle = row
-                poa.FocusedColumn = poa.Columns("CPOASTATUS")
-                poa.SetRowCellValue(row, "CPOASTATUS", "D")
+                ' The user ticks the row's DEL box.
+                Dim table = CType(Field(screen, "grConcdslmasterpoa"), Control).Controls.OfType(Of DataGridView)().Single()
+                Dim del = table.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.DataPropertyName = "DEL")
+                table.CurrentCell = table(del.Index, row)
+                table.CurrentCell.Value = True
+                Assert.Equal("D", CStr(poa.GetRowCellValue(row, "CPOASTATUS")))
                 poa.SetRowCellValue(row, "CCDSLSTATUS", "Delete")
                 Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, OtherMastersTests.Click(screen, "Save"))
                 Assert.Equal({"1|2201000000000001|N|S|POA GIVEN", "2|2201000000000002|D|D|SECOND HOLDER POA"}, SavedPoas())
