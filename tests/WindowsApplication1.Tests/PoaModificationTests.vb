@@ -56,9 +56,10 @@ Public Class PoaModificationTests
     <InlineData(True)>
     Public Sub BrowseShowsTheClientsPoaDetails(branch As Boolean)
         Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
-        Dim opened = OpenedWithClient(branch:=branch)
-        Dim screen = opened.Screen
+        Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
         Try
+            opened = OpenedWithClient(branch:=branch)
+            Dim screen = opened.Screen
             Assert.Equal({"POA15201", "KAVITA JOSHI", "1234567800015201", "1234567800015201"},
                          {Field(screen, "ctxtclientcode").Text, Field(screen, "ctxtClientName").Text, Field(screen, "ctxtCdslBoId").Text, Field(screen, "ctxtcdslpoaid").Text})
             Assert.Equal("CDSL Client", Field(screen, "leAcType").Text)
@@ -71,7 +72,7 @@ Public Class PoaModificationTests
             Dim sign = CType(Field(screen, "picCDSLPOASign"), DevExpress.XtraEditors.PictureEdit)
             Assert.Equal(Drawing.Color.Red.ToArgb(), New Drawing.Bitmap(sign.Image).GetPixel(0, 0).ToArgb())
         Finally
-            OtherMastersTests.Leave(opened)
+            If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
             GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
             If host IsNot Nothing Then
                 If Not host.HasExited Then host.Kill() : host.WaitForExit()
