@@ -12,7 +12,6 @@ Partial Class FrmCDDModification
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -351,32 +350,5 @@ Partial Class FrmCDDModification
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents imgBankMaster As DevExpress.Utils.ImageCollection
-    Friend WithEvents grpnsdladdressdetails As DevExpress.XtraLayout.LayoutControlGroup
-    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
-    Friend WithEvents Bar2 As DevExpress.XtraBars.Bar
-    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents ImageCollectionNew As DevExpress.Utils.ImageCollection
-    Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents stbarstatus As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents BarStaticItem2 As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents barStaticItemfrmInwardDate As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents BarStaticItem3 As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents stbarMaker As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents PnlMain As DevExpress.XtraEditors.PanelControl
-    Friend WithEvents GrpTop As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents LePEP As DevExpress.XtraEditors.LookUpEdit
-    Friend WithEvents StyleController1 As DevExpress.XtraEditors.StyleController
-    Friend WithEvents LeRiskType As DevExpress.XtraEditors.LookUpEdit
-    Friend WithEvents LblPEP As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents LblRiskType As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents LblPanNo As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents cTxtPANNo As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents chkselectall As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents GrConMain As DevExpress.XtraGrid.GridControl
-    Friend WithEvents GrVwMain As DevExpress.XtraGrid.Views.Grid.GridView
 
 End Class

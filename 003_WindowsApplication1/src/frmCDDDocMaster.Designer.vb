@@ -12,7 +12,6 @@ Partial Class frmCDDDocMaster
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -397,27 +396,4 @@ Partial Class frmCDDDocMaster
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents GrpSubProductDetails As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents DxErrorProvider As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
-    Friend WithEvents DxValidationProvider As DevExpress.XtraEditors.DXErrorProvider.DXValidationProvider
-    Friend WithEvents stccTextController As DevExpress.XtraEditors.StyleController
-    Friend WithEvents stccLabelController As DevExpress.XtraEditors.StyleController
-    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
-    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
-    Friend WithEvents pnlHeader As DevExpress.XtraEditors.PanelControl
-    Friend WithEvents ToolTipController As DevExpress.Utils.ToolTipController
-    Friend WithEvents DNFillDisplay As DevExpress.XtraEditors.DataNavigator
-    Friend WithEvents lblProfileCode As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents lblProfileName As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents grConCDDDocMaster As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grVwCDDDocMaster As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents CDOCCODE As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents CDOCDESC As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents ctxtDocDesc As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtDocCode As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents imgProfileMaster As DevExpress.Utils.ImageCollection
 End Class

@@ -12,7 +12,6 @@ Partial Class frmCKYCConsentSetting
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -103,9 +102,4 @@ Partial Class frmCKYCConsentSetting
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents btnSave As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
-    Friend WithEvents grconConsent As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grvwConsent As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents btnExit As DevExpress.XtraEditors.SimpleButton
 End Class

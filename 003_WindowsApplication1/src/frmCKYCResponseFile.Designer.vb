@@ -12,7 +12,6 @@ Partial Class frmCKYCResponseFile
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -441,33 +440,4 @@ Partial Class frmCKYCResponseFile
 
     End Sub
 
-    Friend WithEvents Bar2 As DevExpress.XtraBars.Bar
-    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
-    Friend WithEvents brMainMenu As DevExpress.XtraBars.BarManager
-    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
-    Friend WithEvents ImgCKYC As DevExpress.Utils.ImageCollection
-    Friend WithEvents chkTransmittoNSDL As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents chkTransmittoCDSL As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents btnImport As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents btnTransmit As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents btnSave As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents TabCKYCDet As DevExpress.XtraTab.XtraTabControl
-    Friend WithEvents tabConsent As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents grconConsent As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grvwConsent As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents tabShowData As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents GrConCKYC As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grvwCKYC As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents tabDataWithoutConcent As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents GrconDataWithoutConcent As DevExpress.XtraGrid.GridControl
-    Friend WithEvents GrvwDataWithoutConcent As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents tabDataWithConcent As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents GrconDataWithConcent As DevExpress.XtraGrid.GridControl
-    Friend WithEvents GrvwDataWithConcent As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
-    Friend WithEvents btnExit As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents btnSearchExport As DevExpress.XtraEditors.SimpleButton
 End Class
