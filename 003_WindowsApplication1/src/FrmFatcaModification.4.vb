@@ -374,9 +374,9 @@ Partial Public Class FrmFatcaModification
                     ' before the subtype value is assigned. The two fill methods are called by the
                     ' names they have on the detail control. Only "F" takes the first one.
                     If UsrFATCADet1.lenonacholdertype.Text = "F" Then
-                        Call UsrFATCADet1.FillpNationality()
+                        Call UsrFATCADet1.FillFatcaNonNonACCHOLDERTYPE()
                     Else
-                        Call UsrFATCADet1.FillpNationality2()
+                        Call UsrFATCADet1.FillFatcaNonACCHOLDERTYPE()
                     End If
                     ' Assigned after the holder type list is loaded above, so the saved subtype
                     ' can be found.
@@ -386,7 +386,7 @@ Partial Public Class FrmFatcaModification
                     ' exactly "FCP". For any other category the NFE subtype set next is applied to
                     ' whatever list the lookup already holds.
                     If UsrFATCADet1.leFatcaFFiCategory.Text = "FCP" Then
-                        Call UsrFATCADet1.FillpBirthCountry()
+                        Call UsrFATCADet1.FillFatcaFCPSubtype()
                     End If
                     ' Assigned after the optional FCP fill above.
                     UsrFATCADet1.lenfesubtype.EditValue = dtb.Rows(0)("FNF_NFE_SUBTYPE").ToString

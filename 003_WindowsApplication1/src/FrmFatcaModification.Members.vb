@@ -123,20 +123,12 @@ Partial Public Class FrmFatcaModification
         End Property
     End Class
 
-    ' The navigator's list: the login type (1, Branch, limits the list to the user's branches) and the page asked for.
+    ' The navigator's list: the page asked for.
     Private Enum gblSearchExactPageIndicator
         FirstPage = 1
     End Enum
-    Private ReadOnly Property gintMachineLicenseID As Integer
-        Get
-            Return gLoginType
-        End Get
-    End Property
-    Private ReadOnly Property PbBranchId As String
-        Get
-            Return CStr(gLoginType)
-        End Get
-    End Property
+    Private Const gintMachineLicenseID As Integer = 0
+    Private Const PbBranchId As String = ""
     Private Function gblFuncClientAccessType(ByVal pcModule As String, ByVal pcLevel As String) As String
         Return Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
     End Function
@@ -287,5 +279,17 @@ Partial Public Class FrmFatcaModification
         If DnFillDisplay.Position >= 0 And DnFillDisplay.Position <= dttable.Rows.Count - 1 Then
             DisplayRecord(dttable.Rows(DnFillDisplay.Position)(0).ToString())
         End If
+    End Sub
+End Class
+
+' The detail control's lists that the FATCA record's load fills before setting their values: the non-account
+' holder subtypes by holder type ("F" takes the first) and the FCP subtype list. No file of this program holds
+' their SQL or lists, so each leaves its editor's list empty.
+Partial Public Class UsrFATCADet
+    Friend Sub FillFatcaNonNonACCHOLDERTYPE()
+    End Sub
+    Friend Sub FillFatcaNonACCHOLDERTYPE()
+    End Sub
+    Friend Sub FillFatcaFCPSubtype()
     End Sub
 End Class
