@@ -7,29 +7,6 @@ Imports Xunit
 Public Class CddCkycTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
-    <Theory>
-    <InlineData("mnuCDDDocMaster", "frmCDDDocMaster")>
-    <InlineData("mnuCddModification", "FrmCDDModification")>
-    <InlineData("mnuCKYCConsentsetting", "frmCKYCConsentSetting")>
-    <InlineData("mnuCKYCDataReconcile", "frmCKYCResponseFile")>
-    Public Sub MenuItemOpensItsScreen(item As String, screen As String)
-        Dim shown As List(Of String) = Nothing
-        Dim opened = Open(item, screen, shown)
-        Try
-            Assert.True(opened.Screen.Visible)
-            Assert.Empty(shown)
-        Finally
-            OtherMastersTests.Leave(opened)
-        End Try
-    End Sub
-
-    Private Shared Function Open(item As String, screenName As String, ByRef shown As List(Of String)) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
-        Dim menu = OtherMastersTests.LoggedInMenu()
-        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
-        shown = OtherMastersTests.Doing(Sub() button.PerformClick())
-        Return (menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed), button)
-    End Function
-
     Private Shared Function Member(Of T)(screen As Form, name As String) As T
         Return CType(OtherMastersTests.Member(screen, name), T)
     End Function
@@ -44,16 +21,18 @@ Public Class CddCkycTests
     ''' </summary>
     <Fact>
     Public Sub DocumentMasterAddsFindsModifiesAndDeletes()
-        Dim opened = OtherMastersTests.Opened("mnuCDDDocMaster", "frmCDDDocMaster")
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OtherMastersTests.Opened("mnuCDDDocMaster", "frmCDDDocMaster", shown:=shown)
         Dim screen = opened.Screen
         Try
+            Assert.Empty(shown)
             For Each doc In {("VOTER", "VOTER ID"), ("DL", "DRIVING LICENCE")}
                 OtherMastersTests.Click(screen, "Add")
                 OtherMastersTests.Type(screen, "ctxtDocCode", doc.Item1)
                 OtherMastersTests.Type(screen, "ctxtDocDesc", doc.Item2)
                 Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, OtherMastersTests.Click(screen, "Save"))
             Next
-            Dim stored = OtherMastersTests.Rows("select cdocdesc from tblclcdddocmast where cdoccode in ('VOTER', 'DL') order by cdoccode")
+            Dim stored = OtherMastersTests.Rows("select cdocdesc from tblclcdddocmast where cdoccode in (:a, :b) order by cdoccode", "VOTER", "DL")
             Assert.Equal({"DRIVING LICENCE", "VOTER ID"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
 
             Assert.Equal({"Browse : CDD Document Master Details"}, OtherMastersTests.Click(screen, "Browse", pick:="VOTER"))
@@ -62,11 +41,11 @@ Public Class CddCkycTests
             Assert.False(Member(Of Control)(screen, "ctxtDocCode").Enabled)
             OtherMastersTests.Type(screen, "ctxtDocDesc", "ELECTION CARD")
             Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, OtherMastersTests.Click(screen, "Save"))
-            Assert.Equal("ELECTION CARD", CStr(OtherMastersTests.Rows("select cdocdesc from tblclcdddocmast where cdoccode = 'VOTER'").Rows(0)(0)))
+            Assert.Equal("ELECTION CARD", CStr(OtherMastersTests.Rows("select cdocdesc from tblclcdddocmast where cdoccode = :a", "VOTER").Rows(0)(0)))
 
             OtherMastersTests.Click(screen, "Browse", pick:="DL")
             Assert.Equal({"Do You Want To Delete", "Master Details Deleted Successfully"}, OtherMastersTests.Click(screen, "Delete"))
-            Assert.Equal(0, OtherMastersTests.Rows("select 1 from tblclcdddocmast where cdoccode = 'DL'").Rows.Count)
+            Assert.Equal(0, OtherMastersTests.Rows("select 1 from tblclcdddocmast where cdoccode = :a", "DL").Rows.Count)
 
             Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Click(screen, "Exit"))
             Assert.True(screen.IsDisposed)
@@ -110,7 +89,7 @@ Public Class CddCkycTests
             OtherMastersTests.Type(screen, "ctxtDocCode", "PAN")
             OtherMastersTests.Type(screen, "ctxtDocDesc", "PERMANENT ACCOUNT")
             Assert.Equal({"Do You Want To Save", "Error: the code PAN already exists"}, OtherMastersTests.Click(screen, "Save"))
-            Assert.Equal("PAN CARD", CStr(OtherMastersTests.Rows("select cdocdesc from tblclcdddocmast where cdoccode = 'PAN'").Rows(0)(0)))
+            Assert.Equal("PAN CARD", CStr(OtherMastersTests.Rows("select cdocdesc from tblclcdddocmast where cdoccode = :a", "PAN").Rows(0)(0)))
         Finally
             OtherMastersTests.Leave(opened)
         End Try
@@ -123,9 +102,10 @@ Public Class CddCkycTests
     <Fact>
     Public Sub ConsentSettingKeepsTheTickedFields()
         Dim shown As List(Of String) = Nothing
-        Dim opened = Open("mnuCKYCConsentsetting", "frmCKYCConsentSetting", shown)
+        Dim opened = OtherMastersTests.Opened("mnuCKYCConsentsetting", "frmCKYCConsentSetting", shown:=shown)
         Dim screen = opened.Screen
         Try
+            Assert.Empty(shown)
             Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwConsent")
             Dim row = Function(caption As String) Enumerable.Range(0, grid.RowCount).Single(Function(r) CStr(grid.GetRowCellValue(r, "Field Name")) = caption)
             Assert.True(grid.IsRowSelected(row("Mobile")))
@@ -133,14 +113,14 @@ Public Class CddCkycTests
             grid.UnselectRow(row("Mobile"))
             grid.SelectRow(row("Gender"))
             Assert.Equal({"Do You Want to Save", "Consent Setting Save Successfully"}, Press(screen, "btnSave"))
-            Dim stored = OtherMastersTests.Rows("select ccolumname || cconsent from tblckycconsent where ccolumname in ('MOBILE', 'GENDER', 'EMAILID') order by 1")
+            Dim stored = OtherMastersTests.Rows("select ccolumname || cconsent from tblckycconsent where ccolumname in (:a, :b, :c) order by 1", "MOBILE", "GENDER", "EMAILID")
             Assert.Equal({"EMAILIDY", "GENDERY", "MOBILEN"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
             Assert.True(grid.IsRowSelected(row("Gender")))
             Assert.False(grid.IsRowSelected(row("Mobile")))
             Assert.Equal({"Do You Want To Exit"}, Press(screen, "btnExit"))
             Assert.True(opened.Button.Enabled)
         Finally
-            OtherMastersTests.Rows("update tblckycconsent set cconsent = case ccolumname when 'MOBILE' then 'Y' else 'N' end where ccolumname in ('MOBILE', 'GENDER')")
+            OtherMastersTests.Rows("update tblckycconsent set cconsent = case ccolumname when :a then 'Y' else 'N' end where ccolumname in (:b, :c)", "MOBILE", "MOBILE", "GENDER")
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
@@ -162,9 +142,10 @@ Public Class CddCkycTests
     <Fact>
     Public Sub CddModificationChangesTheRiskOfEveryLinkedPan()
         Dim shown As List(Of String) = Nothing
-        Dim opened = Open("mnuCddModification", "FrmCDDModification", shown)
+        Dim opened = OtherMastersTests.Opened("mnuCddModification", "FrmCDDModification", shown:=shown)
         Dim screen = opened.Screen
         Try
+            Assert.Empty(shown)
             OtherMastersTests.Type(screen, "cTxtPANNo", "AAAPC1551A")
             OtherMastersTests.Click(screen, "Refresh")
             Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
@@ -182,12 +163,12 @@ Public Class CddCkycTests
                 Assert.Single(ftp.Received)
             End Using
             Assert.Equal({"Do You Want To Save", "4 CDD Record(s) Modified"}, shown)
-            Dim kept = OtherMastersTests.Rows("select ncommonclientnumber || ':' || cpannumber || ':' || crisktype || ':' || cpepflag || ':' || cpeppan || ':' || ccategorychangepanflag || ':' || coldrisktype || ':' || to_char(dnextreviewdate, 'YYYY-MM-DD') from tblclcdddetails where ncommonclientnumber between 1551 and 1553 order by 1")
+            Dim kept = OtherMastersTests.Rows("select ncommonclientnumber || ':' || cpannumber || ':' || crisktype || ':' || cpepflag || ':' || cpeppan || ':' || ccategorychangepanflag || ':' || coldrisktype || ':' || to_char(dnextreviewdate, 'YYYY-MM-DD') from tblclcdddetails where ncommonclientnumber between :a and :b order by 1", 1551, 1553)
             Dim due = Function(months As Integer) Today.AddMonths(months).ToString("yyyy-MM-dd")
             Assert.Equal({"1551:AAAPC1551A:CDDHIGH:Y:AAAPC1551A:Y:CDDLOW:" & due(12), "1552:AAAPC1551A:CDDHIGH:Y:AAAPC1551A:Y:CDDLOW:" & due(12),
                           "1552:AAAPC1552B:CDDHIGH:C:AAAPC1551A:Y:CDDLOW:" & due(12), "1553:AAAPC1552B:CDDHIGH:C:AAAPC1551A:Y:CDDLOW:" & due(6)},
                          kept.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
-            Assert.Equal("CDDLOW", CStr(OtherMastersTests.Rows("select crisktype from tblclcdddetails where ncommonclientnumber = 1554").Rows(0)(0)))
+            Assert.Equal("CDDLOW", CStr(OtherMastersTests.Rows("select crisktype from tblclcdddetails where ncommonclientnumber = :a", 1554).Rows(0)(0)))
             Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Click(screen, "Exit"))
             Assert.True(opened.Button.Enabled)
         Finally
@@ -201,12 +182,11 @@ Public Class CddCkycTests
     ''' </summary>
     <Fact>
     Public Sub CddModificationChecksThePanTheTicksAndALowerRisk()
-        Dim shown As List(Of String) = Nothing
-        Dim opened = Open("mnuCddModification", "FrmCDDModification", shown)
+        Dim opened = OtherMastersTests.Opened("mnuCddModification", "FrmCDDModification")
         Dim screen = opened.Screen
         Try
             Assert.Equal({"Pan No Cannot Be Blank"}, OtherMastersTests.Click(screen, "Refresh"))
-            OtherMastersTests.Rows("update tblclcdddetails set crisktype = 'CDDHIGH' where ncommonclientnumber = 1554")
+            OtherMastersTests.Rows("update tblclcdddetails set crisktype = :a where ncommonclientnumber = :b", "CDDHIGH", 1554)
             OtherMastersTests.Type(screen, "cTxtPANNo", "AAAPC1554D")
             OtherMastersTests.Click(screen, "Refresh")
             Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
@@ -219,7 +199,7 @@ Public Class CddCkycTests
             Assert.Equal("CDDLOW", CStr(grid.GetRowCellValue(0, "RiskType")))
             Assert.Equal("CDDHIGH", CStr(grid.GetRowCellValue(0, "Old Risk Type")))
         Finally
-            OtherMastersTests.Rows("update tblclcdddetails set crisktype = 'CDDLOW' where ncommonclientnumber = 1554")
+            OtherMastersTests.Rows("update tblclcdddetails set crisktype = :a where ncommonclientnumber = :b", "CDDLOW", 1554)
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
@@ -232,10 +212,11 @@ Public Class CddCkycTests
     <Fact>
     Public Sub ReconcileListsTheDifferencesAndKeepsTheChosenOnes()
         Dim shown As List(Of String) = Nothing
-        Dim opened = Open("mnuCKYCDataReconcile", "frmCKYCResponseFile", shown)
+        Dim opened = OtherMastersTests.Opened("mnuCKYCDataReconcile", "frmCKYCResponseFile", shown:=shown)
         Dim screen = opened.Screen
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "ckycresponse1555.txt")
         Try
+            Assert.Empty(shown)
             IO.File.WriteAllLines(file, {
                 "cclientcode|cconstitutiontype|nacctholdertype|nckycrefno|capplicantprefix|capplicantfirstname|capplicantlastname|capplicantname|cfatherspouseflag|cfatherspousename|cmothername|cgender|cmaritalstatus|cnationality|ddateofbirth|cresidentialstatus|cpermanentaddress1|cpermanentaddress2|cpermanentcity|cpermanentstate|cpermanentcountry|cpermanentpin|ccorrespondenceaddcountry|nmobile|cemailid",
                 "CK1555|01|1|50015500000001|MRS|ASHA|RAO|ASHA RAO|01|RAMESH RAO|SITA RAO|F|01|IN|1985-03-01|01|14 LAKE ROAD|ANDHERI|MUMBAI|MH|IN|400053|IN|9800009999|asha.rao@localhost"})
@@ -254,7 +235,7 @@ Public Class CddCkycTests
                 Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkTransmittoCDSL").Checked = True
                 Assert.Equal({"Do You Want To Save", "2 Correction(s) Saved"}, Press(screen, "btnSave"))
             End Using
-            Dim kept = Function() OtherMastersTests.Rows("select cfieldname || ':' || cccmdata || ':' || cckycdata || ':' || ccdslupdateflag || ':' || (dldtransmit is not null) || ':' || (dcdsltransmit is not null) from tblckycreconcile where cckycfilename = 'ckycresponse1555.txt' order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
+            Dim kept = Function() OtherMastersTests.Rows("select cfieldname || ':' || cccmdata || ':' || cckycdata || ':' || ccdslupdateflag || ':' || (dldtransmit is not null) || ':' || (dcdsltransmit is not null) from tblckycreconcile where cckycfilename = :a order by 1", "ckycresponse1555.txt").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
             Assert.Equal({"MOBILE:9800001555:9800009999:Y:false:false", "PERMANENTADDRESS1:12 LAKE ROAD:14 LAKE ROAD:Y:false:false"}, kept())
             Assert.Equal({"Updated Sucessfully to LD And CDSL"}, Press(screen, "btnTransmit"))
             Assert.Equal({"MOBILE:9800001555:9800009999:Y:true:true", "PERMANENTADDRESS1:12 LAKE ROAD:14 LAKE ROAD:Y:true:true"}, kept())

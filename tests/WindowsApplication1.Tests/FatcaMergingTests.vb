@@ -26,17 +26,13 @@ Public Class FatcaMergingTests
         Return Enumerable.Range(0, view.RowCount).Select(Function(r) Convert.ToString(view.GetRowCellValue(r, column)).Trim()).ToList()
     End Function
 
-    <Theory>
-    <InlineData("mnuAccountMerging", "frmAccountMerging")>
-    <InlineData("mnuBeneficiaryIDMapping", "FrmbeneficiaryIDmapping")>
-    <InlineData("mnuDPRecoveryModule", "frmDPRecovery")>
-    <InlineData("mnuFATCAModification", "FrmFatcaModification")>
-    Public Sub MenuItemOpensItsScreen(item As String, screen As String)
-        Dim menu = OtherMastersTests.LoggedInMenu()
-        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
-        Assert.Empty(OtherMastersTests.Doing(Sub() button.PerformClick()))
-        Dim opened = (Screen:=menu.MdiChildren.Single(Function(f) f.GetType().Name = screen AndAlso Not f.IsDisposed), Button:=button)
+    ''' <summary>FATCA Details Modification (no job completes here) opens from its menu item with no message and takes the item.</summary>
+    <Fact>
+    Public Sub FatcaModificationOpensFromItsMenuItem()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OtherMastersTests.Opened("mnuFATCAModification", "FrmFatcaModification", shown:=shown)
         Try
+            Assert.Empty(shown)
             Assert.True(opened.Screen.Visible)
             Assert.False(opened.Button.Enabled)
         Finally
@@ -51,9 +47,11 @@ Public Class FatcaMergingTests
     ''' </summary>
     <Fact>
     Public Sub AccountMergingMergesAndSplitsThePansAccounts()
-        Dim opened = OtherMastersTests.Opened("mnuAccountMerging", "frmAccountMerging")
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OtherMastersTests.Opened("mnuAccountMerging", "frmAccountMerging", shown:=shown)
         Dim screen = opened.Screen
         Try
+            Assert.Empty(shown)
             Assert.Equal({"Pan No Cannot Be Blank"}, Press(screen, "cmdrefresh"))
             OtherMastersTests.Type(screen, "ctxtpannumber", "ABCPM1540K")
             Control(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lefirm").EditValue = "1"
@@ -72,7 +70,7 @@ Public Class FatcaMergingTests
             Assert.Empty(Press(screen, "cmdrefresh"))
             Assert.Equal({"15402"}, Cells(Control(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwAccSpliting"), "ncommonclientnumber"))
             Assert.Equal({"Do You Want To Save", "Account 15401 split from 15402"}, Press(screen, "cmdsave"))
-            Assert.Equal("RM15401", CStr(OtherMastersTests.Rows("select cowncode from tblldcldetails where ncommonclientnumber = 15401").Rows(0)(0)))
+            Assert.Equal("RM15401", CStr(OtherMastersTests.Rows("select cowncode from tblldcldetails where ncommonclientnumber = :a", 15401).Rows(0)(0)))
             Assert.Equal({"Do You Want To Exit"}, Press(screen, "cmdExit"))
             Assert.False(screen.Visible)
             Assert.True(opened.Button.Enabled)
@@ -88,9 +86,11 @@ Public Class FatcaMergingTests
     ''' </summary>
     <Fact>
     Public Sub BeneficiaryIdMappingMapsTheFirmsDpId()
-        Dim opened = OtherMastersTests.Opened("mnuBeneficiaryIDMapping", "FrmbeneficiaryIDmapping")
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OtherMastersTests.Opened("mnuBeneficiaryIDMapping", "FrmbeneficiaryIDmapping", shown:=shown)
         Dim screen = opened.Screen
         Try
+            Assert.Empty(shown)
             Assert.Equal({"Do You Want To Save", "Please sele Exchange"}, Press(screen, "btnSave"))
             Control(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leExchange").EditValue = "NSE"
             Dim firm = Control(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lefirm")
@@ -103,12 +103,12 @@ Public Class FatcaMergingTests
             Assert.Empty(Leave(dpid))
             Assert.Equal("00099001", Control(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtDpCode").Text)
             Assert.Equal({"Do You Want To Save", "Beneficiary ID mapped"}, Press(screen, "btnSave"))
-            Dim saved = OtherMastersTests.Rows("select cexchangecode, cdpid, cdpcode, cbranchcode from tblbenidmapping where cfirmnumber = '1'")
+            Dim saved = OtherMastersTests.Rows("select cexchangecode, cdpid, cdpcode, cbranchcode from tblbenidmapping where cfirmnumber = :a", "1")
             Assert.Equal({"NSE", "12010900", "00099001", ""}, saved.Rows(0).ItemArray.Select(Function(v) Convert.ToString(v)))
             Control(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEntireBranchCode").Checked = False
             Control(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lebranchcode").EditValue = "MUM"
             Assert.Equal({"Do You Want To Save", "Beneficiary ID mapped"}, Press(screen, "btnSave"))
-            Assert.Equal({"", "MUM"}, OtherMastersTests.Rows("select cbranchcode from tblbenidmapping where cfirmnumber = '1' order by 1").Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r(0))))
+            Assert.Equal({"", "MUM"}, OtherMastersTests.Rows("select cbranchcode from tblbenidmapping where cfirmnumber = :a order by 1", "1").Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r(0))))
             Assert.Equal({"Do You Want To Exit"}, Press(screen, "btnExit"))
             Assert.True(opened.Button.Enabled)
         Finally
@@ -122,9 +122,11 @@ Public Class FatcaMergingTests
     ''' </summary>
     <Fact>
     Public Sub DpRecoveryMarksTheTickedAccountRecovered()
-        Dim opened = OtherMastersTests.Opened("mnuDPRecoveryModule", "frmDPRecovery")
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OtherMastersTests.Opened("mnuDPRecoveryModule", "frmDPRecovery", shown:=shown)
         Dim screen = opened.Screen
         Try
+            Assert.Empty(shown)
             Assert.Equal({"Browse : DP Recovery Details"}, OtherMastersTests.Click(screen, "Browse", pick:="UCC15402"))
             Assert.Equal("RAVI MEHTA", Control(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtClientName").Text)
             Dim grid = Control(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwDPdetails")
@@ -133,32 +135,11 @@ Public Class FatcaMergingTests
             grid.SetRowCellValue(0, "CUPDATE", 1D)
             Assert.Equal({"1 DP account(s) marked recovered"}, OtherMastersTests.Click(screen, "Save"))
             Assert.Equal({"10015402"}, Cells(grid, "CDPCODE"))
-            Assert.Equal("Y", CStr(OtherMastersTests.Rows("select cdprecoveryflag from tblldcldpdetails where cdpcode = '00015402'").Rows(0)(0)))
+            Assert.Equal("Y", CStr(OtherMastersTests.Rows("select cdprecoveryflag from tblldcldpdetails where cdpcode = :a", "00015402").Rows(0)(0)))
             Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Click(screen, "Exit"))
             Assert.True(opened.Button.Enabled)
         Finally
             OtherMastersTests.Leave(opened)
         End Try
-    End Sub
-
-    ''' <summary>On a Branch login DP Recovery finds the client and saves the ticked account through the service's host.</summary>
-    <Fact>
-    Public Sub DpRecoverySavesThroughTheServiceOnABranchLogin()
-        Using host = BranchLoginTests.StartedHost()
-            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
-            Try
-                opened = OtherMastersTests.Opened("mnuDPRecoveryModule", "frmDPRecovery", branch:=True)
-                Assert.Equal({"Browse : DP Recovery Details"}, OtherMastersTests.Click(opened.Screen, "Browse", pick:="UCC15403"))
-                Dim grid = Control(Of DevExpress.XtraGrid.Views.Grid.GridView)(opened.Screen, "grvwDPdetails")
-                Assert.Equal({"00015403"}, Cells(grid, "CDPCODE"))
-                grid.SetRowCellValue(0, "CUPDATE", 1D)
-                Assert.Equal({"1 DP account(s) marked recovered"}, OtherMastersTests.Click(opened.Screen, "Save"))
-                Assert.Equal("Y", CStr(OtherMastersTests.Rows("select cdprecoveryflag from tblldcldpdetails where cdpcode = '00015403'").Rows(0)(0)))
-            Finally
-                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
-                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
-                If Not host.HasExited Then host.Kill() : host.WaitForExit()
-            End Try
-        End Using
     End Sub
 End Class

@@ -126,11 +126,27 @@ Public Class OtherMastersTests
         Return Program.GetType("WindowsApplication1.generalmodule").GetMethod("GetDataTable", {GetType(String)}).Invoke(Nothing, {sql})
     End Function
 
-    ''' <summary>Opens the screen from its menu item as the user does; gives the screen and the menu item.</summary>
-    Friend Shared Function Opened(item As String, screenName As String, Optional branch As Boolean = False) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
+    ''' <summary>The rows of SQL whose binds (:a, :b, ...) take <paramref name="values"/> in order, through the HO login's connection.</summary>
+    Friend Shared Function Rows(sql As String, ParamArray values As Object()) As DataTable
+        Dim connection As WindowsApplication1.LDconnection = Program.GetType("WindowsApplication1.modHODataCall").GetField("moRKConnection", Any).GetValue(Nothing)
+        Using command As New Oracle.ManagedDataAccess.Client.OracleCommand(sql, connection.gConnectionOpen)
+            For Each value In values
+                command.Parameters.Add(New Oracle.ManagedDataAccess.Client.OracleParameter("p" & command.Parameters.Count, value))
+            Next
+            Dim table As New DataTable
+            Using adapter As New Oracle.ManagedDataAccess.Client.OracleDataAdapter(command)
+                adapter.Fill(table)
+            End Using
+            Return table
+        End Using
+    End Function
+
+    ''' <summary>Opens the screen from its menu item as the user does; gives the screen and the menu item (and in
+    ''' <paramref name="shown"/> the messages the opening showed).</summary>
+    Friend Shared Function Opened(item As String, screenName As String, Optional branch As Boolean = False, Optional ByRef shown As List(Of String) = Nothing) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
         Dim menu = LoggedInMenu(branch)
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
-        Doing(Sub() button.PerformClick())
+        shown = Doing(Sub() button.PerformClick())
         Return (menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed), button)
     End Function
 

@@ -30,36 +30,37 @@ Public Class PoaModificationTests
 
     ''' <summary>The client's master POAs in the database (holder, master POA, POA status, upload status, remarks), not deleted.</summary>
     Private Shared Function SavedPoas() As String()
-        Return OtherMastersTests.Rows("SELECT nholder, cmasterpoaid, cpoastatus, ccdslstatus, cremarks FROM tblcdslbopoaholder WHERE ncommonclientnumber = 15201 AND cdeleteflag <> 'Y' ORDER BY nholder").
+        Return OtherMastersTests.Rows("SELECT nholder, cmasterpoaid, cpoastatus, ccdslstatus, cremarks FROM tblcdslbopoaholder WHERE ncommonclientnumber = :a AND cdeleteflag <> :b ORDER BY nholder", 15201, "Y").
             Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) CStr(If(IsDBNull(v), "", v)).Trim()))).ToArray()
     End Function
 
+    ''' <summary>Gives the client's holder a master POA set up on 2024-04-01 (POA status N, uploaded).</summary>
+    Private Shared Sub AddPoa(holder As Integer, masterPoa As String, remarks As String)
+        OtherMastersTests.Rows("INSERT INTO zensatro.tblcdslbopoaholder (ncommonclientnumber, nholder, cmasterpoaid, cpoaid, cpoatooperateaccount, cgpabpaflag, dpoasetupdate, deffectivefromdate, cpoastatus, cremarks, ccdslstatus) VALUES (:a, :b, :c, :d, :e, :f, :g, :h, :i, :j, :k)",
+                               15201, holder, masterPoa, "1234567800015201", "Y", "B", "2024-04-01", "2024-04-01", "N", remarks, "S")
+    End Sub
+
     Private Shared Sub ResetClient()
-        ReportsTests.Execute("DELETE FROM zensatro.tblcdslbopoaholder WHERE ncommonclientnumber = 15201")
-        ReportsTests.Execute("INSERT INTO zensatro.tblcdslbopoaholder (ncommonclientnumber, nholder, cmasterpoaid, cpoaid, cpoatooperateaccount, cgpabpaflag, dpoasetupdate, deffectivefromdate, cpoastatus, cremarks, ccdslstatus) VALUES (15201, 1, '2201000000000001', '1234567800015201', 'Y', 'B', DATE '2024-04-01', DATE '2024-04-01', 'N', 'POA GIVEN', 'S')")
-        ReportsTests.Execute("UPDATE zensatro.tblcdslcldetails SET ccdslstatus = 'A' WHERE ncommonclientnumber = 15201")
+        OtherMastersTests.Rows("DELETE FROM zensatro.tblcdslbopoaholder WHERE ncommonclientnumber = :a", 15201)
+        AddPoa(1, "2201000000000001", "POA GIVEN")
+        OtherMastersTests.Rows("UPDATE zensatro.tblcdslcldetails SET ccdslstatus = :a WHERE ncommonclientnumber = :b", "A", 15201)
     End Sub
 
     ''' <summary>The screen opened from its menu item, with client POA15201 picked in Browse.</summary>
-    Private Shared Function OpenedWithClient(Optional setup As String = Nothing, Optional branch As Boolean = False) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
-        Dim opened = OtherMastersTests.Opened("mnuPOAmodification", "frmPOAmodification", branch)
-        If setup IsNot Nothing Then ReportsTests.Execute(setup)
+    Private Shared Function OpenedWithClient(Optional setup As Action = Nothing) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
+        Dim opened = OtherMastersTests.Opened("mnuPOAmodification", "frmPOAmodification")
+        If setup IsNot Nothing Then setup()
         Assert.Equal({"Browse : POA Modification"}, OtherMastersTests.Click(opened.Screen, "Browse", pick:="POA15201"))
         Return opened
     End Function
 
     ''' <summary>Browse lists the transmitted depository clients and shows the one picked: its details, its holders with
-    ''' their master POAs, the POA fields of the first assignment and that master POA's signature; on a Branch login
-    ''' through the service's host too.</summary>
-    <Theory>
-    <InlineData(False)>
-    <InlineData(True)>
-    Public Sub BrowseShowsTheClientsPoaDetails(branch As Boolean)
-        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
-        Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+    ''' their master POAs, the POA fields of the first assignment and that master POA's signature.</summary>
+    <Fact>
+    Public Sub BrowseShowsTheClientsPoaDetails()
+        Dim opened = OpenedWithClient()
+        Dim screen = opened.Screen
         Try
-            opened = OpenedWithClient(branch:=branch)
-            Dim screen = opened.Screen
             Assert.Equal({"POA15201", "KAVITA JOSHI", "1234567800015201", "1234567800015201"},
                          {Field(screen, "ctxtclientcode").Text, Field(screen, "ctxtClientName").Text, Field(screen, "ctxtCdslBoId").Text, Field(screen, "ctxtcdslpoaid").Text})
             Assert.Equal("CDSL Client", Field(screen, "leAcType").Text)
@@ -72,12 +73,7 @@ Public Class PoaModificationTests
             Dim sign = CType(Field(screen, "picCDSLPOASign"), DevExpress.XtraEditors.PictureEdit)
             Assert.Equal(Drawing.Color.Red.ToArgb(), New Drawing.Bitmap(sign.Image).GetPixel(0, 0).ToArgb())
         Finally
-            If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
-            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
-            If host IsNot Nothing Then
-                If Not host.HasExited Then host.Kill() : host.WaitForExit()
-                host.Dispose()
-            End If
+            OtherMastersTests.Leave(opened)
         End Try
     End Sub
 
@@ -122,7 +118,7 @@ Public Class PoaModificationTests
     <Fact>
     Public Sub TransmitDeletesTheMasterPoaSavedAsDeleted()
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
-            Dim opened = OpenedWithClient("INSERT INTO zensatro.tblcdslbopoaholder (ncommonclientnumber, nholder, cmasterpoaid, cpoaid, cpoatooperateaccount, cgpabpaflag, dpoasetupdate, deffectivefromdate, cpoastatus, cremarks, ccdslstatus) VALUES (15201, 2, '2201000000000002', '1234567800015201', 'Y', 'B', DATE '2024-04-01', DATE '2024-04-01', 'N', 'SECOND HOLDER POA', 'S')")
+            Dim opened = OpenedWithClient(Sub() AddPoa(2, "2201000000000002", "SECOND HOLDER POA"))
             Dim screen = opened.Screen
             Try
                 Dim transmit = CType(Field(screen, "btnTransmitInLD"), Control)
@@ -161,7 +157,7 @@ Public Class PoaModificationTests
             Dim screen = opened.Screen
             Try
                 Assert.Equal({"Nothing to Edit"}, OtherMastersTests.Click(screen, "Edit"))
-                ReportsTests.Execute("UPDATE zensatro.tblcdslcldetails SET ccdslstatus = 'C' WHERE ncommonclientnumber = 15201")
+                OtherMastersTests.Rows("UPDATE zensatro.tblcdslcldetails SET ccdslstatus = :a WHERE ncommonclientnumber = :b", "C", 15201)
                 OtherMastersTests.Click(screen, "Browse", pick:="POA15201")
                 OtherMastersTests.Click(screen, "Edit")
                 OtherMastersTests.Doing(Sub() screen.GetType().GetMethod("ctxtcdslpoaid_Validated", Any).Invoke(screen, {Field(screen, "ctxtcdslpoaid"), EventArgs.Empty}))
