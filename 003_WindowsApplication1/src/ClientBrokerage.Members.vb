@@ -18,6 +18,7 @@ Public Class frmQuickSearch
     Public mcloption As String = ""
     Public mcclientcode As String = ""
     Public mccomclno As String = ""
+    Public moFormName As String = ""
     Private WithEvents ctxtSearch As New DevExpress.XtraEditors.TextEdit
     Private WithEvents grdClients As New DataGridView
 

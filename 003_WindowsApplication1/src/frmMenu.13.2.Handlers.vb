@@ -13,13 +13,6 @@ Imports CCMDPBase
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuKRADetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuKRADetails.ItemClick
-        MainformDisplay()
-        FrmKRADetails.MdiParent = Me
-        FrmKRADetails.Show()
-        mnuKRADetails.Enabled = False
-    End Sub
-
     Private Sub mnuaccloseletter_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuaccloseletter.ItemClick
         ' All closure letters run on one default instance of frmComRptLet, chosen by pnMenuIndex
         ' 18 to 21. That is why each letter handler disables the sibling letter items too, and not

@@ -403,6 +403,12 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuKRADetails_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuKRADetails.ItemClick
+        MainformDisplay()
+        FrmKRADetails.MdiParent = Me
+        FrmKRADetails.Show()
+        mnuKRADetails.Enabled = False
+    End Sub
     Private Sub mnuImpLDclosure_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpLDclosure.ItemClick
         MainformDisplay()
         frmImpData.MdiParent = Me

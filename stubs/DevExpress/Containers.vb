@@ -305,6 +305,11 @@ Namespace DevExpress.XtraEditors
 
     Public Delegate Sub NavigatorButtonClickEventHandler(sender As Object, e As NavigatorButtonClickEventArgs)
 
+    ''' <summary>A navigator for a grid or other list control; it moves as DataNavigator does.</summary>
+    Public Class ControlNavigator
+        Inherits DataNavigator
+    End Class
+
     ''' <summary>A list box over a list or a data source.</summary>
     Public Class ListBoxControl
         Inherits ListBox

@@ -44,6 +44,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ' The CVL KRA SOAP service's address (com/cvlkra/www/Reference.vb): an outside host, here on this machine.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8734/PANInquiry.asmx")>  _
+        Public ReadOnly Property ZENSATRO_com_cvlkra_www_PANInquiry() As String
+            Get
+                Return CType(Me("ZENSATRO_com_cvlkra_www_PANInquiry"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,351 @@
+' Members that the KRA modification screen FrmKRADetails (group A2-KYC-modification) calls and no file declares:
+' each in its smallest working form, with only what its callers use.
+Partial Public Class FrmKRADetails
+    ' The screen's events carry no values: their handlers take no arguments.
+    Private Delegate Sub SaveEventHandler()
+    Private Delegate Sub DeleteEventHandler()
+    Private Delegate Sub QueryEventHandler()
+    Private Delegate Sub FindEventHandler()
+    Private Delegate Sub FirstRowEventHandler()
+    Private Delegate Sub PreviousRowEventHandler()
+    Public Delegate Sub PrintClickEventHandler()
+    Public Delegate Sub CloseButtonClickEventHandler()
+    Public Delegate Sub RefreshDataEventHandler()
+    Public Delegate Sub ExtraClickEventHandler()
+    Public Delegate Sub NextClickEventHandler()
+    Public Delegate Sub PreviousClickEventHandler()
+    Private Event BrowseClicked()
+    Private Event DeleteClicked()
+    Private Event EditClicked()
+    Private Event CloseClicked()
+    Private Event FHKYCVerifiedChanged()
+
+
+    ' The controls the load (.16) fills that the designer pieces do not declare: the client master's KRA tab
+    ' (UsrKRADetails) declares them under these names and types; InitializeComponent makes them with the others.
+    Friend WithEvents ctxtckycno1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtckycno2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtckycno3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhfnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhkraEID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhkraposcode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhkravid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhlnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhmnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtfhRelId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtGenfathername As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtGenmothermaidenname As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtkra2PlaceofBirth As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldnameasperPAN As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldshnameasperPAN As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtldthnameasperPAN As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshfnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtShkraEID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshkrafathername As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshkraregno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshkravid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshlnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtshmnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtShRelId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtthfnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtthkraEID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtthkraotheroccupation As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtthkravid As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtthlnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtthmnameaspan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents ctxtThRelId As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents leFatherSpouseFlag As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leFatherSpousePrefix As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lefhckycidproof As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lefhkraAppType As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lefhkragender As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents leshckycidproof As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lethckycidproof As DevExpress.XtraEditors.LookUpEdit
+
+    ' The director grid's cell editors that setkragrid (.15) gives its columns.
+    Friend RepoCboKraFinyr As New DevExpress.XtraEditors.Repository.RepositoryItemComboBox()
+    Friend Repocbokrastatusid As New DevExpress.XtraEditors.Repository.RepositoryItemComboBox()
+    Friend RepoChkKraApp As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
+    Friend RepoChkKraGrpId As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
+    Friend Repodsgntxtbhx As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend Repokraaudite As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend Repokramarkstxtbhx As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend Repokrapartoiftxtbhx As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend Repokraso_statusuptxt As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend RepotxtDes As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend Repotxtkraaddminusparto As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend RepotxtKraColumn20 As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend Repotxtkragrdreview As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend Repotxtkraself_remark As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend Repotxtkraunisat As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend RepotxtKraurl As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+    Friend RepotxtKraYear As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+
+    ' The designer pieces declare the controls but no piece holds their InitializeComponent: it makes every control
+    ' and component the pieces declare, names them and lays them out (ClientMasterLayout.Lay), with the tab pages on
+    ' their tab controls, and puts the toolbar's bar on the form.
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim parts As New List(Of Object), names As New List(Of String)
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly
+        For Each prop In GetType(FrmKRADetails).GetProperties(flags)
+            If Not GetType(System.ComponentModel.Component).IsAssignableFrom(prop.PropertyType) OrElse GetType(FrmKRADetails).GetField("_" & prop.Name, flags) Is Nothing OrElse prop.GetValue(Me) IsNot Nothing Then Continue For
+            Dim part = Activator.CreateInstance(prop.PropertyType)
+            prop.SetValue(Me, part)
+            If TypeOf part Is DevExpress.XtraTab.XtraTabPage OrElse TypeOf part Is DevExpress.XtraTab.XtraTabControl Then
+                CType(part, Control).Name = prop.Name
+            ElseIf Not TypeOf part Is DevExpress.XtraBars.BarDockControl AndAlso Not TypeOf part Is DevExpress.XtraBars.BarManager AndAlso Not TypeOf part Is DevExpress.XtraBars.Bar AndAlso part IsNot LayoutControl1 Then
+                parts.Add(part)
+                names.Add(prop.Name)
+            End If
+        Next
+        Me.SuspendLayout()
+        ' The pages go on the tab controls by their numbers: 1 to 4 on the first, the others on the second.
+        For Each page In {XtraTabPage1, XtraTabPage2, XtraTabPage3, XtraTabPage4, XtraTabPage5, XtraTabPage7}
+            If page Is Nothing Then Continue For
+            If page Is XtraTabPage1 OrElse page Is XtraTabPage4 Then XtraTabControl1.TabPages.Add(page) Else XtraTabControl2.TabPages.Add(page)
+        Next
+        ClientMasterLayout.Lay(XtraTabPage1, LayoutControl1, Nothing, parts.ToArray(), names.ToArray())
+        XtraTabControl2.Dock = DockStyle.Bottom
+        XtraTabControl2.Height = 200
+        XtraTabControl1.Dock = DockStyle.Fill
+        Me.Controls.Add(XtraTabControl1)
+        Me.Controls.Add(XtraTabControl2)
+        LDBarManager.Form = Me
+        For Each loDock In {barDockControlTop, barDockControlBottom, barDockControlLeft, barDockControlRight}
+            LDBarManager.DockControls.Add(loDock)
+            Me.Controls.Add(loDock)
+        Next
+        barDockControlTop.Dock = DockStyle.Top
+        LDBarManager.Bars.Add(Bar1)
+        Me.KeyPreview = True
+        Me.ClientSize = New Size(1000, 600)
+        Me.Name = "FrmKRADetails"
+        Me.Text = "KRA Modification"
+        Me.ResumeLayout(False)
+        cls1 = toolBar
+        cls2 = commonFunctions
+        gToolbar = toolBar
+        gCommonFunction = commonFunctions
+        gobjkraMod = modification
+        mtooltip = toolTipCtrl
+        dt = dtMaster
+    End Sub
+
+    ' The toolbar's items (LD_ToolBar reads "&Caption$image" and names each button by its caption), which no file
+    ' holds: one for each of the screen's jobs that a handler answers.
+    Private Const mcTb1KRAdetl As String = "&Find$6"
+    Private Const mcTb2CRA As String = "&Browse$5"
+    Private Const mcTb3Others As String = "&Edit$1"
+    Private Const mcSh1KRAdetls As String = "&Save$2"
+    Private Const mcSh2CRA As String = "&Delete$3"
+    Private Const mcSh3Others As String = "&Close$4"
+
+    ' The toolbar's buttons raise the events that the screen's handlers answer (the Load's ToolBarButtonClick names
+    ' other buttons, barbtn*, which the toolbar does not have). Save raises the KYC check and save (.3).
+    Private Sub LDBarManager_JobClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles LDBarManager.ItemClick
+        Select Case e.Item.Name
+            Case "Find" : RaiseEvent Find()
+            Case "Browse" : RaiseEvent BrowseClicked()
+            Case "Edit" : RaiseEvent EditClicked()
+            Case "Save" : RaiseEvent FHKYCVerifiedChanged()
+            Case "Delete" : RaiseEvent DeleteClicked()
+            Case "Close" : RaiseEvent CloseClicked()
+        End Select
+    End Sub
+
+    ' The close (ExitBtn_CLickCheck) sets gblnClickClose once the user says Yes; FormClosing reads it as mbCloseForm.
+    Private ReadOnly Property mbCloseForm As Boolean
+        Get
+            Return gblnClickClose
+        End Get
+    End Property
+
+    ' The mode LD_EnableDisableToolBar takes on load and on Escape: the screen opens showing data.
+    Private mcModeParent As String = "DATA"
+    ' PAN-wise update of the client's other accounts: its panel shows only when the company allows it.
+    Private mePANwiseupb As Boolean = False
+
+    ' The session the SQL builders (TORVEDOR) take first, under the names the pieces pass it.
+    Private ReadOnly Property gLEAD As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property GlobalCompanyCode As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property MainCompanyId As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    ' The KRA queries: TORVEDOR's clsModification.getkradetails, under the names the pieces call it.
+    Private Function getKRADetails(c As TORVEDOR.clsconnection, n As Integer, a As String, b As String, d As String, f As String, g As String, h As String, i As String, j As String, Optional k As String = Nothing) As String
+        Return CStr(modification.getkradetails(c, n, a, b, d, f, g, h, i, j, k))
+    End Function
+    Private ReadOnly Property CCKRADetails As TORVEDOR.clsModification
+        Get
+            Return modification
+        End Get
+    End Property
+
+    ' Their readers: each runs its query through LD_DataTable (ModDataCall routes it on the login type); the other
+    ' programs' logins, servers and modes they pass are the session's own.
+    Private NotInheritable Class KraData
+        Public Function GetDbRecords(sql As String, a As String, b As String, c As String, ByRef err As String, Optional mode As String = "") As DataTable
+            Return LD_DataTable(sql, gcUserId, gcUserPass, gcDataString(0), err)
+        End Function
+        Public Function GetDStr(sql As String, a As String, b As String, c As String, ByRef err As String, Optional mode As String = "") As DataTable
+            Return GetDbRecords(sql, a, b, c, err)
+        End Function
+        Public Function getTableNoSorting(sql As String, a As String, b As Object, c As String, ByRef err As String, Optional mode As String = "") As DataTable
+            Return GetDbRecords(sql, a, "", c, err)
+        End Function
+    End Class
+    Private ReadOnly OraDbConnect As New KraData, CCVS As KraData = OraDbConnect, gobjData As KraData = OraDbConnect
+    Private GlobalDbMode As String = "", GlobalUserId As String = "", GlobalPassword As String = "", GlobalSchema As String = "", GlobalPOS As String = ""
+    Private GlobalServers As String() = {""}, MainConnList As String() = {""}, gOracleDatabase As String() = {""}
+    Private MainConnUser As String = "", MainConnPass As String = "", MainYearId As String = ""
+    Private gDatabaseType As String = "", gServerDateFormat As String = "", gCLIENTMSTREPORTING As String = ""
+    ' The user's details as the other program keeps them: (16) is the user type (ACC users edit FI clients).
+    Private gUserDetails As String() = New String(16) {}, MainInp As String() = New String(16) {}
+    Private dt1 As DataTable, Ldid As String = "", mstr As String = "", StrContNo As String = ""
+    ' The common search's query of another program's query list, which no file holds.
+    Private gcQuerySearch As String = "", AllQueryArray As String() = New String(119) {}
+
+    Private ReadOnly Property gCaption As String
+        Get
+            Return Text
+        End Get
+    End Property
+
+    ' The error handlers the pieces call: the program's CatchOperations.
+    Private Sub ShowExceptionError(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Sub gExceptN(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Sub CatchException(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    ' The Load's builders of the generated "KRA Details" tabs: each puts a text field for its tab in the tab's layout.
+    Private Sub AddSampleTextEdit(lc As DevExpress.XtraLayout.LayoutControl, tabName As String, n As Integer)
+        lc.Root.AddItem(tabName & " " & (n + 1), New DevExpress.XtraEditors.TextEdit With {.Name = "ctxtSample" & n})
+    End Sub
+    Private Sub CreateSampleTextEditControlClient(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 0)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient1(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 1)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient2(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 2)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient3(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 3)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient4(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 4)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient5(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 5)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient6(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 6)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient7(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 7)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient8(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 8)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient9(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 9)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient10(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 10)
+    End Sub
+    Private Sub CreateSampleTextEditControlClient11(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
+        AddSampleTextEdit(lc, tabName, 11)
+    End Sub
+
+    ' The loaders the Find, Browse and Load call: the KRA grid is the director grid that setkragrid (.15) loads;
+    ' the header, the addresses and the holders' details are all filled by ShowKRADetails (.16), which each caller
+    ' runs first, so these have nothing more to load.
+    Private Sub ShowKRAGrid(clientNo As String)
+        setkragrid("grVwkradirector")
+    End Sub
+    Private Sub gshwkradir(clientNo As String)
+        ShowKRAGrid(clientNo)
+    End Sub
+    Private Sub gshwkraaddrInformation(clientNo As String)
+    End Sub
+    Private Sub ShowCAddressGrid(clientNo As String)
+    End Sub
+    Private Sub GetKRAHedData(clientNo As String)
+    End Sub
+    Private Sub BtnKRADetCloseClick(clientNo As String)
+    End Sub
+    ' The look-ups fill themselves when their editors are made (the HandleCreated pieces).
+    Private Sub populatelookup()
+    End Sub
+    ' The director grid's cells take their columns' editors (setkragrid); its lookup editors and errors have no
+    ' other settings here.
+    Private Sub grVwkradirector_CustomRowCellEdit()
+    End Sub
+    Private Sub SetRepoGridLookupEdit(name As String, filter As String, displayMember As String)
+    End Sub
+    Private Sub WriteErr(view As DevExpress.XtraGrid.Views.Grid.GridView)
+    End Sub
+    ' Query 19's holder tab: its fields are filled with the third holder's.
+    Private Sub Show051_1(clientNo As String)
+    End Sub
+
+    ' The holders' fields that ShowKRADetails fills are cleared when the client has no KRA row for that holder: the
+    ' first holder's fields carry "fhkra" in their names, the second's "shkra", the third's "thkra".
+    Private Sub ClearHolder(part As String)
+        For Each prop In GetType(FrmKRADetails).GetProperties(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly)
+            If prop.Name.IndexOf(part, StringComparison.OrdinalIgnoreCase) < 0 Then Continue For
+            Dim editor = TryCast(prop.GetValue(Me), DevExpress.XtraEditors.BaseEdit)
+            If editor IsNot Nothing Then editor.EditValue = Nothing
+        Next
+    End Sub
+    Private Sub Clear010_1()
+        ClearHolder("fhkra")
+    End Sub
+    Private Sub Clear050_1()
+        ClearHolder("shkra")
+    End Sub
+    Private Sub Clear060_1()
+        ClearHolder("thkra")
+    End Sub
+
+    Private Function CheckQuote(Of T)(value As Object) As T
+        Return LDcommonFunctions.NullToEmpty(Of T)(value)
+    End Function
+
+    ' Edit opens the KRA tabs for change as well.
+    Private Sub enAblekraControl()
+        gCommonFunction.LD_EnableChange(XtraTabControl2, True)
+    End Sub
+    ' Data access of ACC users to a record: no file keeps whom it allows, so none passes.
+    Private Function validDataAccess(id As Integer) As Boolean
+        Return False
+    End Function
+    ' The SH/TH delete is the KYC save, which writes the delete flag of the ticked holder (CCMRCDELFLAG, .3).
+    Private Sub gProcessKRASHTHDeleteData()
+        RaiseEvent FHKYCVerifiedChanged()
+    End Sub
+
+    ' The menu item that opens the screen (its close gives it back), for the toolbar's action audit.
+    Public ReadOnly Property Menu() As DevExpress.XtraBars.BarButtonItem Implements IMenuDetails.Menu
+        Get
+            Return frmMenu.mnuKRADetails
+        End Get
+    End Property
+End Class

@@ -1,0 +1,99 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The KRA modification screen (FrmKRADetails, group A2-KYC-modification) as frmMenu opens it for the seeded user
+' after the HO login, driven through its own toolbar. Needs an X display and the local database (db/start.sh).
+Public Class KraDetailsTests
+
+    Private Shared Function Opened() As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
+        Return OtherMastersTests.Opened("mnuKRADetails", "FrmKRADetails")
+    End Function
+
+    Private Shared Sub Leave(opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem))
+        If Not opened.Screen.IsDisposed Then OtherMastersTests.Leave(opened)
+    End Sub
+
+    ''' <summary>KRA Modification opens the screen with its toolbar and the generated KRA tabs (disabled until Edit),
+    ''' and disables its menu item.</summary>
+    <Fact>
+    Public Sub KraModificationOpensFromItsMenuItem()
+        Dim opened = KraDetailsTests.Opened()
+        Try
+            Assert.True(opened.Screen.Visible)
+            Assert.False(opened.Button.Enabled)
+            Assert.Equal({"Find", "Browse", "Edit", "Save", "Delete", "Close"}, OtherMastersTests.Buttons(opened.Screen).Select(Function(i) i.Name).ToArray())
+            Dim tabs = CType(OtherMastersTests.Member(opened.Screen, "XtraTabControl2"), DevExpress.XtraTab.XtraTabControl)
+            Assert.Contains("Additional KRA Details", tabs.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage).Select(Function(p) p.Text))
+            Assert.False(tabs.Enabled)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Close asks first: No keeps the screen; Yes closes it and gives the menu item back.</summary>
+    <Fact>
+    Public Sub KraModificationClosesOnYesAndGivesItsMenuItemBack()
+        Dim opened = KraDetailsTests.Opened()
+        Try
+            Assert.Equal({"Do You Want To Close ?"}, OtherMastersTests.Click(opened.Screen, "Close", DialogResult.No).ToArray())
+            Assert.False(opened.Screen.IsDisposed)
+            Assert.False(opened.Button.Enabled)
+            Assert.Equal({"Do You Want To Close ?"}, OtherMastersTests.Click(opened.Screen, "Close", DialogResult.Yes).ToArray())
+            Assert.True(opened.Screen.IsDisposed)
+            Assert.True(opened.Button.Enabled)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Delete needs the second or third holder ticked: with neither it says so and nothing is deleted; with the
+    ''' second holder ticked it goes on to the save that writes the delete flag, without that message.</summary>
+    <Fact>
+    Public Sub KraModificationDeleteAsksForAHolderFirst()
+        Dim opened = KraDetailsTests.Opened()
+        Try
+            Assert.Equal({"Please select atleat one option SH/TH"}, OtherMastersTests.Click(opened.Screen, "Delete").ToArray())
+            CType(OtherMastersTests.Member(opened.Screen, "ChkSHDelete"), DevExpress.XtraEditors.CheckEdit).Checked = True
+            Assert.Empty(OtherMastersTests.Click(opened.Screen, "Delete"))
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Browse and Edit read the client through TORVEDOR's getkradetails, which takes its SQL from the hidden
+    ''' string table: its stamp alone reaches the database, which refuses it, and no client is shown.</summary>
+    <Fact>
+    Public Sub KraModificationBrowseAndEditStopOnTheirHiddenQueries()
+        Dim opened = KraDetailsTests.Opened()
+        Try
+            Assert.Contains(OtherMastersTests.Click(opened.Screen, "Browse"), Function(text) text.Contains("syntax error"))
+            Assert.Contains(OtherMastersTests.Click(opened.Screen, "Edit"), Function(text) text.Contains("syntax error"))
+            Assert.Equal("", CType(OtherMastersTests.Member(opened.Screen, "cTxtClientCode"), Control).Text)
+            Assert.False(CType(OtherMastersTests.Member(opened.Screen, "XtraTabControl2"), Control).Enabled)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The KYC application's date and number are required: leaving either empty keeps the user in it; given,
+    ''' the user may leave.</summary>
+    <Fact>
+    Public Sub KraModificationRequiresTheApplicationDateAndNumber()
+        Dim opened = KraDetailsTests.Opened()
+        Try
+            For Each field In {"ddpfhkraappldt", "ctxtfhkraapplno"}
+                Dim check = opened.Screen.GetType().GetMethod(field & "_Validating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                Dim box = CType(OtherMastersTests.Member(opened.Screen, field), DevExpress.XtraEditors.BaseEdit)
+                Dim leaving As New System.ComponentModel.CancelEventArgs()
+                check.Invoke(opened.Screen, {box, leaving})
+                Assert.True(leaving.Cancel, field)
+                box.Text = If(field.StartsWith("ddp"), "01/04/2024", "KYC1001")
+                leaving = New System.ComponentModel.CancelEventArgs()
+                check.Invoke(opened.Screen, {box, leaving})
+                Assert.False(leaving.Cancel, field)
+            Next
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+End Class
