@@ -26,33 +26,21 @@ Partial Public Class FrmKRADetails
     Friend WithEvents ctxtckycno1 As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtckycno2 As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtckycno3 As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtfhfnameaspan As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtfhkraEID As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtfhkraposcode As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtfhkravid As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtfhlnameaspan As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtfhmnameaspan As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtfhRelId As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtGenfathername As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtGenmothermaidenname As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtkra2PlaceofBirth As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtldnameasperPAN As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtldshnameasperPAN As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtldthnameasperPAN As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtshfnameaspan As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtShkraEID As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtshkrafathername As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtshkraregno As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtshkravid As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtshlnameaspan As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtshmnameaspan As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtShRelId As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtthfnameaspan As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtthkraEID As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtthkraotheroccupation As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtthkravid As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtthlnameaspan As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents ctxtthmnameaspan As DevExpress.XtraEditors.TextEdit
     Friend WithEvents ctxtThRelId As DevExpress.XtraEditors.TextEdit
     Friend WithEvents leFatherSpouseFlag As DevExpress.XtraEditors.LookUpEdit
     Friend WithEvents leFatherSpousePrefix As DevExpress.XtraEditors.LookUpEdit
@@ -130,6 +118,12 @@ Partial Public Class FrmKRADetails
         gobjkraMod = modification
         mtooltip = toolTipCtrl
         dt = dtMaster
+        CL = masterLookup
+        clsMasterLookup = masterLookup
+        ObjClsMasterLookup = masterLookup
+        obj_lookup = masterLookup
+        objloaddata = masterLookup
+        objModify = modification
     End Sub
 
     ' The toolbar's items (LD_ToolBar reads "&Caption$image" and names each button by its caption), which no file
@@ -337,15 +331,105 @@ Partial Public Class FrmKRADetails
     Private Function validDataAccess(id As Integer) As Boolean
         Return False
     End Function
+    ' The look-ups' readers as the other programs' pieces call them (.10, .13, .22, .23, .24): each runs the builder's
+    ' query, its "{0}" schema prefix filled with none, through LD_DataTable; the logins, servers and sessions they
+    ' pass are the session's own.
+    Private Shared Function LookupRows(sql As String) As DataTable
+        Dim lcErr As String = ""
+        Return If(LD_DataTable(String.Format(sql, ""), gcUserId, gcUserPass, gcDataString(0), lcErr), New DataTable)
+    End Function
+    Private Function GetNationalityTable(sql As String, a As String, b As String, c As String, ByRef list As String, d As String) As DataTable
+        Return LookupRows(sql)
+    End Function
+    Private Function getDataSource(sql As String, a As String, b As String, c As String, ByRef rowid As String, d As String) As DataTable
+        Return LookupRows(sql)
+    End Function
+    Private Function GetDataTable(sql As String, a As String, b As String, c As String, ByRef err As String, d As String) As DataTable
+        Return LookupRows(sql)
+    End Function
+    Private Function Funload_data(sql As String, a As String, b As String, c As String, ByRef msg As String, d As String) As DataTable
+        Return LookupRows(sql)
+    End Function
+
+    ' The session object of the other programs whose pieces make up this screen, under the names each calls it
+    ' (UserDetails, GCommanCls, GlobalVariables, exceptionProcedure, objExInterface): the SQL builders' session is
+    ' LdSession, its logins and servers are empty (the readers use the program's own), errors go to CatchOperations.
+    Private NotInheritable Class OtherSession
+        Public ReadOnly Property sysoid As TORVEDOR.clsconnection = LdSession
+        Public ReadOnly Property CompIDVbl As TORVEDOR.clsconnection = LdSession
+        Public ReadOnly Property CurrentForm As TORVEDOR.clsconnection = LdSession
+        Public token As String = "", userid As String = "", sessionid As String = "", ConnStr As String = "", DbType As String = ""
+        Public UserPrefBranch As String = "", CompanyCode As String = "", UserCode As String = ""
+        Public companyids As String() = {""}, DbNames As String() = {""}, ServerNames As String() = {""}
+        ' The user's statuses as the other program keeps them: (16) is the KRA status ("Accepted" lists the PAN's clients).
+        Public StatusValues As String() = New String(16) {}
+        Public Function GetData(sql As String, ParamArray more As Object()) As DataTable
+            Return LookupRows(sql)
+        End Function
+        Public Sub ShowException(ex As Exception, frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+        Public Sub ELMessageBox(ex As Exception, frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+        Public Sub CatchException(ex As Exception, frm As Object)
+            CatchOperations(ex, frm)
+        End Sub
+    End Class
+    Private ReadOnly UserDetails As New OtherSession, GCommanCls As OtherSession = UserDetails, GlobalVariables As OtherSession = UserDetails
+    Private ReadOnly exceptionProcedure As OtherSession = UserDetails, objExInterface As OtherSession = UserDetails
+    Private ReadOnly Property AppUserName As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property Language As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private AppConnectionString As String = "", AppCompanyCode As String = "", AppBranchCode As String = "", AppUserRoles As String() = {""}
+    Private DBConnectionString As String = "", gc_strApplicationPath As String = "", gc_strApplicationPath_Log As String = "", gc_strDBParams As String() = {""}
+    Private xSession As String = ""
+    Private Sub romError(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+    Private Sub ExceptionMsg(ex As Exception, frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+
+    ' The menu item (IMenuDetails.Menu, .24) as the other program names the main menu.
+    Private NotInheritable Class ModuleMenu
+        Public NotInheritable Class FormMenu
+            Public Shared ReadOnly Property frmCCMMain As frmMenu
+                Get
+                    Return My.Forms.frmMenu
+                End Get
+            End Property
+        End Class
+    End Class
+    ' The mandatory fields of a client's KRA details that "same as previous" (.24) checks: no file keeps them, so
+    ' none passes.
+    Private Function ValidateMandatoryFields(clientId As Integer) As Boolean
+        Return False
+    End Function
+    ' The amount fields take digits only (.34).
+    Private Sub KeyPressNumberOnly(sender As Object, e As KeyPressEventArgs)
+        e.Handled = Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar))
+    End Sub
+
     ' The SH/TH delete is the KYC save, which writes the delete flag of the ticked holder (CCMRCDELFLAG, .3).
     Private Sub gProcessKRASHTHDeleteData()
         RaiseEvent FHKYCVerifiedChanged()
     End Sub
+End Class
 
-    ' The menu item that opens the screen (its close gives it back), for the toolbar's action audit.
-    Public ReadOnly Property Menu() As DevExpress.XtraBars.BarButtonItem Implements IMenuDetails.Menu
-        Get
-            Return frmMenu.mnuKRADetails
-        End Get
+Partial Public Class WaitForm
+    ''' <summary>The wait window that a screen's constructor shows (FrmKRADetails) with the company's logo: its Load
+    ''' sets this False once it is ready, which takes the window away; True shows it again.</summary>
+    Public WriteOnly Property Displaylogo As Boolean
+        Set(ByVal value As Boolean)
+            Instance() = value
+        End Set
     End Property
 End Class

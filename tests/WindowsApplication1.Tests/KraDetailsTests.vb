@@ -13,12 +13,16 @@ Public Class KraDetailsTests
         If Not opened.Screen.IsDisposed Then OtherMastersTests.Leave(opened)
     End Sub
 
-    ''' <summary>KRA Modification opens the screen with its toolbar and the generated KRA tabs (disabled until Edit),
-    ''' and disables its menu item.</summary>
+    ''' <summary>KRA Modification opens the screen, with no message and its wait window gone once it is ready, with its
+    ''' toolbar and the generated KRA tabs (disabled until Edit), and disables its menu item.</summary>
     <Fact>
     Public Sub KraModificationOpensFromItsMenuItem()
-        Dim opened = KraDetailsTests.Opened()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = OtherMastersTests.Member(menu, "mnuKRADetails")
+        Assert.Empty(OtherMastersTests.Doing(Sub() button.PerformClick()))
+        Dim opened = (Screen:=menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmKRADetails"), Button:=button)
         Try
+            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is WindowsApplication1.WaitForm AndAlso f.Visible)
             Assert.True(opened.Screen.Visible)
             Assert.False(opened.Button.Enabled)
             Assert.Equal({"Find", "Browse", "Edit", "Save", "Delete", "Close"}, OtherMastersTests.Buttons(opened.Screen).Select(Function(i) i.Name).ToArray())
@@ -92,6 +96,42 @@ Public Class KraDetailsTests
                 check.Invoke(opened.Screen, {box, leaving})
                 Assert.False(leaving.Cancel, field)
             Next
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+    ''' <summary>The holders' look-ups fill themselves as they are made, from the builders' queries (.10, .13): the
+    ''' nationality, other nationality, PAN exemption category and company status lists.</summary>
+    <Fact>
+    Public Sub KraModificationLookupsListTheirChoices()
+        Dim opened = KraDetailsTests.Opened()
+        Try
+            For Each pick In {"lefhkranationality=INDIAN", "leshkraothernationality=UNITED STATES OF AMERICA", "lefhkrapancategory=SIKKIM RESIDENT", "lefhkracompanystatus=PUBLIC LIMITED"}
+                Dim box = CType(OtherMastersTests.Member(opened.Screen, pick.Split("="c)(0)), DevExpress.XtraEditors.LookUpEdit)
+                Dim unused = box.Handle
+                Dim rows = CType(box.Properties.DataSource, DataView)
+                Assert.NotNull(rows)
+                Assert.Contains(pick.Split("="c)(1), rows.Cast(Of DataRowView).Select(Function(r) CStr(r(box.Properties.DisplayMember))))
+            Next
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The other nationality is for a holder without a nationality: leaving the nationality blank opens it,
+    ''' choosing one closes it (.19).</summary>
+    <Fact>
+    Public Sub KraModificationOtherNationalityOnlyWithoutNationality()
+        Dim opened = KraDetailsTests.Opened()
+        Try
+            Dim check = opened.Screen.GetType().GetMethod("lefhkranationality_Validating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Dim nationality = CType(OtherMastersTests.Member(opened.Screen, "lefhkranationality"), DevExpress.XtraEditors.LookUpEdit)
+            Dim other = CType(OtherMastersTests.Member(opened.Screen, "lefhkraothernationality"), Control)
+            check.Invoke(opened.Screen, {nationality, New System.ComponentModel.CancelEventArgs()})
+            Assert.True(other.Enabled)
+            nationality.Text = "INDIAN"
+            check.Invoke(opened.Screen, {nationality, New System.ComponentModel.CancelEventArgs()})
+            Assert.False(other.Enabled)
         Finally
             Leave(opened)
         End Try
