@@ -216,57 +216,32 @@ Partial Public Class FrmKRADetails
         End Get
     End Property
 
-    ' The error handlers the pieces call: the program's CatchOperations.
-    Private Sub ShowExceptionError(ex As Exception, frm As Object)
+    ' The error handlers the pieces call, under their several names: the program's CatchOperations.
+    Private Sub HandOnError(ex As Exception, frm As Object)
         CatchOperations(ex, frm)
     End Sub
-    Private Sub gExceptN(ex As Exception, frm As Object)
-        CatchOperations(ex, frm)
-    End Sub
-    Private Sub CatchException(ex As Exception, frm As Object)
-        CatchOperations(ex, frm)
-    End Sub
+    Private ReadOnly ShowExceptionError As Action(Of Exception, Object) = AddressOf HandOnError
+    Private ReadOnly gExceptN As Action(Of Exception, Object) = AddressOf HandOnError
+    Private ReadOnly CatchException As Action(Of Exception, Object) = AddressOf HandOnError
+    Private ReadOnly romError As Action(Of Exception, Object) = AddressOf HandOnError
+    Private ReadOnly ExceptionMsg As Action(Of Exception, Object) = AddressOf HandOnError
 
     ' The Load's builders of the generated "KRA Details" tabs: each puts a text field for its tab in the tab's layout.
     Private Sub AddSampleTextEdit(lc As DevExpress.XtraLayout.LayoutControl, tabName As String, n As Integer)
         lc.Root.AddItem(tabName & " " & (n + 1), New DevExpress.XtraEditors.TextEdit With {.Name = "ctxtSample" & n})
     End Sub
-    Private Sub CreateSampleTextEditControlClient(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 0)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient1(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 1)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient2(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 2)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient3(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 3)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient4(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 4)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient5(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 5)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient6(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 6)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient7(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 7)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient8(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 8)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient9(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 9)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient10(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 10)
-    End Sub
-    Private Sub CreateSampleTextEditControlClient11(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
-        AddSampleTextEdit(lc, tabName, 11)
-    End Sub
+    Private ReadOnly CreateSampleTextEditControlClient As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 0)
+    Private ReadOnly CreateSampleTextEditControlClient1 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 1)
+    Private ReadOnly CreateSampleTextEditControlClient2 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 2)
+    Private ReadOnly CreateSampleTextEditControlClient3 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 3)
+    Private ReadOnly CreateSampleTextEditControlClient4 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 4)
+    Private ReadOnly CreateSampleTextEditControlClient5 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 5)
+    Private ReadOnly CreateSampleTextEditControlClient6 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 6)
+    Private ReadOnly CreateSampleTextEditControlClient7 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 7)
+    Private ReadOnly CreateSampleTextEditControlClient8 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 8)
+    Private ReadOnly CreateSampleTextEditControlClient9 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 9)
+    Private ReadOnly CreateSampleTextEditControlClient10 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 10)
+    Private ReadOnly CreateSampleTextEditControlClient11 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 11)
 
     ' The loaders the Find, Browse and Load call: the KRA grid is the director grid that setkragrid (.15) loads;
     ' the header, the addresses and the holders' details are all filled by ShowKRADetails (.16), which each caller
@@ -338,18 +313,14 @@ Partial Public Class FrmKRADetails
         Dim lcErr As String = ""
         Return If(LD_DataTable(String.Format(sql, ""), gcUserId, gcUserPass, gcDataString(0), lcErr), New DataTable)
     End Function
-    Private Function GetNationalityTable(sql As String, a As String, b As String, c As String, ByRef list As String, d As String) As DataTable
+    Private Delegate Function LookupReader(sql As String, a As String, b As String, c As String, ByRef message As String, d As String) As DataTable
+    Private Function ReadLookup(sql As String, a As String, b As String, c As String, ByRef message As String, d As String) As DataTable
         Return LookupRows(sql)
     End Function
-    Private Function getDataSource(sql As String, a As String, b As String, c As String, ByRef rowid As String, d As String) As DataTable
-        Return LookupRows(sql)
-    End Function
-    Private Function GetDataTable(sql As String, a As String, b As String, c As String, ByRef err As String, d As String) As DataTable
-        Return LookupRows(sql)
-    End Function
-    Private Function Funload_data(sql As String, a As String, b As String, c As String, ByRef msg As String, d As String) As DataTable
-        Return LookupRows(sql)
-    End Function
+    Private ReadOnly GetNationalityTable As LookupReader = AddressOf ReadLookup
+    Private ReadOnly getDataSource As LookupReader = AddressOf ReadLookup
+    Private ReadOnly GetDataTable As LookupReader = AddressOf ReadLookup
+    Private ReadOnly Funload_data As LookupReader = AddressOf ReadLookup
 
     ' The session object of the other programs whose pieces make up this screen, under the names each calls it
     ' (UserDetails, GCommanCls, GlobalVariables, exceptionProcedure, objExInterface): the SQL builders' session is
@@ -391,12 +362,6 @@ Partial Public Class FrmKRADetails
     Private AppConnectionString As String = "", AppCompanyCode As String = "", AppBranchCode As String = "", AppUserRoles As String() = {""}
     Private DBConnectionString As String = "", gc_strApplicationPath As String = "", gc_strApplicationPath_Log As String = "", gc_strDBParams As String() = {""}
     Private xSession As String = ""
-    Private Sub romError(ex As Exception, frm As Object)
-        CatchOperations(ex, frm)
-    End Sub
-    Private Sub ExceptionMsg(ex As Exception, frm As Object)
-        CatchOperations(ex, frm)
-    End Sub
 
     ' The menu item (IMenuDetails.Menu, .24) as the other program names the main menu.
     Private NotInheritable Class ModuleMenu

@@ -136,4 +136,22 @@ Public Class KraDetailsTests
             Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>On a Branch login the look-ups read their choices through the service's host.</summary>
+    <Fact>
+    Public Sub BranchLoginKraModificationLookupsReadThroughTheService()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuKRADetails", "FrmKRADetails", branch:=True)
+                Dim box = CType(OtherMastersTests.Member(opened.Screen, "lefhkrapancategory"), DevExpress.XtraEditors.LookUpEdit)
+                Dim unused = box.Handle
+                Assert.Contains("CENTRAL GOVERNMENT", CType(box.Properties.DataSource, DataView).Cast(Of DataRowView).Select(Function(r) CStr(r("pancode"))))
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
 End Class

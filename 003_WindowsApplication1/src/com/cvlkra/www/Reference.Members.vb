@@ -12,94 +12,62 @@ Namespace com.cvlkra.www
     Public Delegate Sub InteropBulkResponseCompletedEventHandler(ByVal sender As Object, ByVal e As InteropBulkResponseCompletedEventArgs)
     Public Delegate Sub SolicitPANDetailsFetchALLKRACompletedEventHandler(ByVal sender As Object, ByVal e As SolicitPANDetailsFetchALLKRACompletedEventArgs)
 
-    Public Class RTAPANDataDownloadCompletedEventArgs
+    ' The results of an operation's call: Result is its return value, read as GetPasswordCompletedEventArgs reads its own.
+    Public MustInherit Class CompletedEventArgs(Of T)
         Inherits System.ComponentModel.AsyncCompletedEventArgs
-        Private results() As Object
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        Private ReadOnly results() As Object
+        Protected Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
             MyBase.New(exception, cancelled, userState)
             Me.results = results
         End Sub
-        Public ReadOnly Property Result() As String
+        Public ReadOnly Property Result() As T
             Get
                 Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), String)
+                Return CType(Me.results(0), T)
             End Get
         End Property
+    End Class
+
+    Public Class RTAPANDataDownloadCompletedEventArgs
+        Inherits CompletedEventArgs(Of String)
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
     End Class
 
     Public Class RTAPANDataDownload_XMLDocCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        Private results() As Object
+        Inherits CompletedEventArgs(Of System.Xml.XmlNode)
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        Public ReadOnly Property Result() As System.Xml.XmlNode
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), System.Xml.XmlNode)
-            End Get
-        End Property
     End Class
 
     Public Class InsertUpdateKYCRecordCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        Private results() As Object
+        Inherits CompletedEventArgs(Of System.Xml.XmlNode)
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        Public ReadOnly Property Result() As System.Xml.XmlNode
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), System.Xml.XmlNode)
-            End Get
-        End Property
     End Class
 
     Public Class InteropBulkInquiryCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        Private results() As Object
+        Inherits CompletedEventArgs(Of System.Xml.XmlNode)
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        Public ReadOnly Property Result() As System.Xml.XmlNode
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), System.Xml.XmlNode)
-            End Get
-        End Property
     End Class
 
     Public Class InteropBulkResponseCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        Private results() As Object
+        Inherits CompletedEventArgs(Of System.Xml.XmlNode)
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        Public ReadOnly Property Result() As System.Xml.XmlNode
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), System.Xml.XmlNode)
-            End Get
-        End Property
     End Class
 
     Public Class SolicitPANDetailsFetchALLKRACompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        Private results() As Object
+        Inherits CompletedEventArgs(Of System.Xml.XmlNode)
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        Public ReadOnly Property Result() As System.Xml.XmlNode
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), System.Xml.XmlNode)
-            End Get
-        End Property
     End Class
 
 End Namespace
