@@ -124,6 +124,9 @@ Partial Public Class FrmKRADetails
         obj_lookup = masterLookup
         objloaddata = masterLookup
         objModify = modification
+        moMasterlookup = masterLookup
+        LookupObj = masterLookup
+        oMasterLookupMgr = masterLookup
     End Sub
 
     ' The toolbar's items (LD_ToolBar reads "&Caption$image" and names each button by its caption), which no file
@@ -225,6 +228,7 @@ Partial Public Class FrmKRADetails
     Private ReadOnly CatchException As Action(Of Exception, Object) = AddressOf HandOnError
     Private ReadOnly romError As Action(Of Exception, Object) = AddressOf HandOnError
     Private ReadOnly ExceptionMsg As Action(Of Exception, Object) = AddressOf HandOnError
+    Private ReadOnly MyExceptionHandler As Action(Of Exception, Object) = AddressOf HandOnError
 
     ' The Load's builders of the generated "KRA Details" tabs: each puts a text field for its tab in the tab's layout.
     Private Sub AddSampleTextEdit(lc As DevExpress.XtraLayout.LayoutControl, tabName As String, n As Integer)
@@ -306,7 +310,7 @@ Partial Public Class FrmKRADetails
     Private Function validDataAccess(id As Integer) As Boolean
         Return False
     End Function
-    ' The look-ups' readers as the other programs' pieces call them (.10, .13, .22, .23, .24): each runs the builder's
+    ' The look-ups' readers as the other programs' pieces call them (.8 to .10, .12, .13, .22 to .24): each runs the builder's
     ' query, its "{0}" schema prefix filled with none, through LD_DataTable; the logins, servers and sessions they
     ' pass are the session's own.
     Private Shared Function LookupRows(sql As String) As DataTable
@@ -321,9 +325,10 @@ Partial Public Class FrmKRADetails
     Private ReadOnly getDataSource As LookupReader = AddressOf ReadLookup
     Private ReadOnly GetDataTable As LookupReader = AddressOf ReadLookup
     Private ReadOnly Funload_data As LookupReader = AddressOf ReadLookup
+    Private ReadOnly populateLookupEdit As LookupReader = AddressOf ReadLookup
 
     ' The session object of the other programs whose pieces make up this screen, under the names each calls it
-    ' (UserDetails, GCommanCls, GlobalVariables, exceptionProcedure, objExInterface): the SQL builders' session is
+    ' (UserDetails, GCommanCls, GlobalVariables, exceptionProcedure, objExInterface, DBHelper, SharedFunctions): the SQL builders' session is
     ' LdSession, its logins and servers are empty (the readers use the program's own), errors go to CatchOperations.
     Private NotInheritable Class OtherSession
         Public ReadOnly Property sysoid As TORVEDOR.clsconnection = LdSession
@@ -335,6 +340,12 @@ Partial Public Class FrmKRADetails
         ' The user's statuses as the other program keeps them: (16) is the KRA status ("Accepted" lists the PAN's clients).
         Public StatusValues As String() = New String(16) {}
         Public Function GetData(sql As String, ParamArray more As Object()) As DataTable
+            Return LookupRows(sql)
+        End Function
+        Public Function GetDataTable_List(sql As String, a As String, b As String, c As String, ByRef filter As String, d As String) As DataTable
+            Return LookupRows(sql)
+        End Function
+        Public Function LoadLookUpData(sql As String, a As String, b As String, c As String, ByRef caption As String, d As String) As DataTable
             Return LookupRows(sql)
         End Function
         Public Sub ShowException(ex As Exception, frm As Object)
@@ -349,6 +360,7 @@ Partial Public Class FrmKRADetails
     End Class
     Private ReadOnly UserDetails As New OtherSession, GCommanCls As OtherSession = UserDetails, GlobalVariables As OtherSession = UserDetails
     Private ReadOnly exceptionProcedure As OtherSession = UserDetails, objExInterface As OtherSession = UserDetails
+    Private ReadOnly DBHelper As OtherSession = UserDetails, SharedFunctions As OtherSession = UserDetails
     Private ReadOnly Property AppUserName As TORVEDOR.clsconnection
         Get
             Return LdSession
@@ -359,6 +371,26 @@ Partial Public Class FrmKRADetails
             Return LdSession
         End Get
     End Property
+    Private ReadOnly Property gsCompanyCode As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property gCompanyCode As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private ReadOnly Property sCurrUserName As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
+    Private gsConnectionString As String = "", gsUserID As String = "", gsMachineName As String = "", gsFinancialYear As String() = {""}
+    Private gDatabaseName As String = "", gUserName As String = "", gBranchList As String() = {""}
+    ' The builders' last argument as .9 passes it (Yes would ask for encrypted SQL).
+    Private gDBConnection As String = ""
+    Private psStrClientTrn As String = "", psStrConnection As String = "", psStrProvider As String = "", psArrDBParams As String() = {""}
     Private AppConnectionString As String = "", AppCompanyCode As String = "", AppBranchCode As String = "", AppUserRoles As String() = {""}
     Private DBConnectionString As String = "", gc_strApplicationPath As String = "", gc_strApplicationPath_Log As String = "", gc_strDBParams As String() = {""}
     Private xSession As String = ""

@@ -544,6 +544,8 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
         ''' <summary>The extra key that opens the popup, beside the usual ones.</summary>
         Public Property AddShortcut As DevExpress.Utils.KeyShortcut = DevExpress.Utils.KeyShortcut.Empty
+        ''' <summary>Whether the user may clear the chosen value (Ctrl+Delete); kept for the editors that read it.</summary>
+        Public Property AllowRemoveSelected As Boolean = True
     End Class
 
     Public Class RepositoryItemCheckedComboBoxEdit

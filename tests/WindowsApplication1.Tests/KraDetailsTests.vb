@@ -100,17 +100,19 @@ Public Class KraDetailsTests
             Leave(opened)
         End Try
     End Sub
-    ''' <summary>The holders' look-ups fill themselves as they are made, from the builders' queries (.10, .13): the
-    ''' nationality, other nationality, PAN exemption category and company status lists.</summary>
+    ''' <summary>The holders' look-ups fill themselves as they are made, from the builders' queries (.8 to .10, .12,
+    ''' .13): nationality, other nationality, PAN exemption category, company status, state, residence and document
+    ''' proofs, political connection and PAN exemption.</summary>
     <Fact>
     Public Sub KraModificationLookupsListTheirChoices()
         Dim opened = KraDetailsTests.Opened()
         Try
-            For Each pick In {"lefhkranationality=INDIAN", "leshkraothernationality=UNITED STATES OF AMERICA", "lefhkrapancategory=SIKKIM RESIDENT", "lefhkracompanystatus=PUBLIC LIMITED"}
+            For Each pick In {"lefhkranationality=INDIAN", "leshkraothernationality=UNITED STATES OF AMERICA", "lefhkrapancategory=SIKKIM RESIDENT", "lefhkracompanystatus=PUBLIC LIMITED",
+                             "lefhkrapfrstate=KARNATAKA", "lefhkraresproof=VOTER ID", "lefhkradocsubmproof=UTILITY BILL", "lefhkrapoliticalconn=POLITICALLY EXPOSED PERSON", "lefhkrapanID=PAN EXEMPTED"}
                 Dim box = CType(OtherMastersTests.Member(opened.Screen, pick.Split("="c)(0)), DevExpress.XtraEditors.LookUpEdit)
                 Dim unused = box.Handle
                 Dim rows = CType(box.Properties.DataSource, DataView)
-                Assert.NotNull(rows)
+                Assert.True(rows IsNot Nothing AndAlso box.Properties.DisplayMember <> "", pick)
                 Assert.Contains(pick.Split("="c)(1), rows.Cast(Of DataRowView).Select(Function(r) CStr(r(box.Properties.DisplayMember))))
             Next
         Finally
