@@ -2,7 +2,7 @@
 -- (TORVEDOR.clsMasterLookup) name, with the L&D builders' "{0}" schema prefix filled with none, in the columns those
 -- queries select. Seeded where the piece binds the columns the query gives: nationality (.10, getNationality 3),
 -- other nationality (.10, getNationality 2), PAN exemption category (.13, getPanexempted 4), company status
--- (.13, getcompanystatus 1), state (.8, getStateLookup 7), residence and document proofs (.9), political connection
+-- (.13, getcompanystatus 1), state (.8, getStateLookup 7), residence and document proofs (.9), residential status, PAN exemption and PAN copy (.11), political connection
 -- and PAN exemption (.12). The others' pieces bind columns their queries do not select (occupation, account,
 -- address and risk types, gender: another program's columns), so they stay empty.
 CREATE TABLE zensatro.nationality (country_code varchar(10), country_nationality varchar(60));
@@ -39,3 +39,10 @@ CREATE TABLE zensatro.ldpoliticalconn (poli_code varchar(10), poli_desc varchar(
 INSERT INTO zensatro.ldpoliticalconn (poli_code, poli_desc) VALUES ('NA', 'NOT APPLICABLE'), ('PEP', 'POLITICALLY EXPOSED PERSON');
 CREATE TABLE zensatro.panexemption (panx_code varchar(10), panx_desc varchar(60));
 INSERT INTO zensatro.panexemption (panx_code, panx_desc) VALUES ('Y', 'PAN EXEMPTED'), ('N', 'PAN NOT EXEMPTED');
+
+CREATE TABLE zensatro.ldcompcdslresident (resstatus_id varchar(10), resstatus varchar(60));
+INSERT INTO zensatro.ldcompcdslresident (resstatus_id, resstatus) VALUES ('R', 'RESIDENT INDIVIDUAL'), ('N', 'NON RESIDENT INDIAN');
+CREATE TABLE zensatro.exemptioncategory (panexempted varchar(10));
+INSERT INTO zensatro.exemptioncategory (panexempted) VALUES ('Y'), ('N');
+CREATE TABLE zensatro.panexemplookup (panattached varchar(10));
+INSERT INTO zensatro.panexemplookup (panattached) VALUES ('Y'), ('N');

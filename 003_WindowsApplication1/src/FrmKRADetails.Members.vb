@@ -229,6 +229,9 @@ Partial Public Class FrmKRADetails
     Private ReadOnly romError As Action(Of Exception, Object) = AddressOf HandOnError
     Private ReadOnly ExceptionMsg As Action(Of Exception, Object) = AddressOf HandOnError
     Private ReadOnly MyExceptionHandler As Action(Of Exception, Object) = AddressOf HandOnError
+    Private Sub showmessage(ex As Exception, frm As Object)
+        HandOnError(ex, frm)
+    End Sub
 
     ' The Load's builders of the generated "KRA Details" tabs: each puts a text field for its tab in the tab's layout.
     Private Sub AddSampleTextEdit(lc As DevExpress.XtraLayout.LayoutControl, tabName As String, n As Integer)
@@ -310,7 +313,7 @@ Partial Public Class FrmKRADetails
     Private Function validDataAccess(id As Integer) As Boolean
         Return False
     End Function
-    ' The look-ups' readers as the other programs' pieces call them (.8 to .10, .12, .13, .22 to .24): each runs the builder's
+    ' The look-ups' readers as the other programs' pieces call them (.8 to .13, .22 to .24): each runs the builder's
     ' query, its "{0}" schema prefix filled with none, through LD_DataTable; the logins, servers and sessions they
     ' pass are the session's own.
     Private Shared Function LookupRows(sql As String) As DataTable
@@ -326,6 +329,7 @@ Partial Public Class FrmKRADetails
     Private ReadOnly GetDataTable As LookupReader = AddressOf ReadLookup
     Private ReadOnly Funload_data As LookupReader = AddressOf ReadLookup
     Private ReadOnly populateLookupEdit As LookupReader = AddressOf ReadLookup
+    Private ReadOnly CreatePagedDataTable As LookupReader = AddressOf ReadLookup
 
     ' The session object of the other programs whose pieces make up this screen, under the names each calls it
     ' (UserDetails, GCommanCls, GlobalVariables, exceptionProcedure, objExInterface, DBHelper, SharedFunctions): the SQL builders' session is
@@ -381,6 +385,11 @@ Partial Public Class FrmKRADetails
             Return LdSession
         End Get
     End Property
+    Private ReadOnly Property ReturnLookupid As TORVEDOR.clsconnection
+        Get
+            Return LdSession
+        End Get
+    End Property
     Private ReadOnly Property sCurrUserName As TORVEDOR.clsconnection
         Get
             Return LdSession
@@ -390,6 +399,7 @@ Partial Public Class FrmKRADetails
     Private gDatabaseName As String = "", gUserName As String = "", gBranchList As String() = {""}
     ' The builders' last argument as .9 passes it (Yes would ask for encrypted SQL).
     Private gDBConnection As String = ""
+    Private KRATYPE As String = "", KeyScanID As String = "", MainTableID As String = "", objparamlist As String() = {""}
     Private psStrClientTrn As String = "", psStrConnection As String = "", psStrProvider As String = "", psArrDBParams As String() = {""}
     Private AppConnectionString As String = "", AppCompanyCode As String = "", AppBranchCode As String = "", AppUserRoles As String() = {""}
     Private DBConnectionString As String = "", gc_strApplicationPath As String = "", gc_strApplicationPath_Log As String = "", gc_strDBParams As String() = {""}

@@ -100,15 +100,16 @@ Public Class KraDetailsTests
             Leave(opened)
         End Try
     End Sub
-    ''' <summary>The holders' look-ups fill themselves as they are made, from the builders' queries (.8 to .10, .12,
-    ''' .13): nationality, other nationality, PAN exemption category, company status, state, residence and document
-    ''' proofs, political connection and PAN exemption.</summary>
+    ''' <summary>The holders' look-ups fill themselves as they are made, from the builders' queries (.8 to .13):
+    ''' nationality, other nationality, PAN exemption category, company status, state, residence and document proofs,
+    ''' political connection, PAN exemption, residential status and PAN copy.</summary>
     <Fact>
     Public Sub KraModificationLookupsListTheirChoices()
         Dim opened = KraDetailsTests.Opened()
         Try
             For Each pick In {"lefhkranationality=INDIAN", "leshkraothernationality=UNITED STATES OF AMERICA", "lefhkrapancategory=SIKKIM RESIDENT", "lefhkracompanystatus=PUBLIC LIMITED",
-                             "lefhkrapfrstate=KARNATAKA", "lefhkraresproof=VOTER ID", "lefhkradocsubmproof=UTILITY BILL", "lefhkrapoliticalconn=POLITICALLY EXPOSED PERSON", "lefhkrapanID=PAN EXEMPTED"}
+                             "lefhkrapfrstate=KARNATAKA", "lefhkraresproof=VOTER ID", "lefhkradocsubmproof=UTILITY BILL", "lefhkrapoliticalconn=POLITICALLY EXPOSED PERSON", "lefhkrapanID=PAN EXEMPTED",
+                             "lefhkraresstatus=NON RESIDENT INDIAN", "lefhkrapancopyattached=Y"}
                 Dim box = CType(OtherMastersTests.Member(opened.Screen, pick.Split("="c)(0)), DevExpress.XtraEditors.LookUpEdit)
                 Dim unused = box.Handle
                 Dim rows = CType(box.Properties.DataSource, DataView)
