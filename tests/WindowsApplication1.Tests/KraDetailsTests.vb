@@ -157,4 +157,22 @@ Public Class KraDetailsTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>Escape asks before it cancels a change; on OK the screen is read-only again, with the SH/TH delete
+    ''' choices left open.</summary>
+    <Fact>
+    Public Sub KraModificationEscapeCancelsAChangeOnOk()
+        Dim opened = KraDetailsTests.Opened()
+        Try
+            Dim keys = opened.Screen.GetType().GetMethod("FrmKRADetails_KeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Dim applNo = CType(OtherMastersTests.Member(opened.Screen, "ctxtfhkraapplno"), Control)
+            applNo.Enabled = True
+            Dim shown = OtherMastersTests.Doing(Sub() keys.Invoke(opened.Screen, {opened.Screen, New KeyEventArgs(Windows.Forms.Keys.Escape)}), DialogResult.OK)
+            Assert.Equal({"Are you sure, You want to Cancel..."}, shown.ToArray())
+            Assert.False(applNo.Enabled)
+            Assert.True(CType(OtherMastersTests.Member(opened.Screen, "ChkSHDelete"), Control).Enabled)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
 End Class
