@@ -22,7 +22,7 @@ Public Class KraDetailsTests
         Assert.Empty(OtherMastersTests.Doing(Sub() button.PerformClick()))
         Dim opened = (Screen:=menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmKRADetails"), Button:=button)
         Try
-            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is WindowsApplication1.WaitForm AndAlso f.Visible)
+            Assert.Null(GetType(WindowsApplication1.WaitForm).GetField("moWaitForm", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing))
             Assert.True(opened.Screen.Visible)
             Assert.False(opened.Button.Enabled)
             Assert.Equal({"Find", "Browse", "Edit", "Save", "Delete", "Close"}, OtherMastersTests.Buttons(opened.Screen).Select(Function(i) i.Name).ToArray())
