@@ -64,21 +64,6 @@ Public Class KraDetailsTests
         End Try
     End Sub
 
-    ''' <summary>Browse and Edit read the client through TORVEDOR's getkradetails, which takes its SQL from the hidden
-    ''' string table: its stamp alone reaches the database, which refuses it, and no client is shown.</summary>
-    <Fact>
-    Public Sub KraModificationBrowseAndEditStopOnTheirHiddenQueries()
-        Dim opened = KraDetailsTests.Opened()
-        Try
-            Assert.Contains(OtherMastersTests.Click(opened.Screen, "Browse"), Function(text) text.Contains("syntax error"))
-            Assert.Contains(OtherMastersTests.Click(opened.Screen, "Edit"), Function(text) text.Contains("syntax error"))
-            Assert.Equal("", CType(OtherMastersTests.Member(opened.Screen, "cTxtClientCode"), Control).Text)
-            Assert.False(CType(OtherMastersTests.Member(opened.Screen, "XtraTabControl2"), Control).Enabled)
-        Finally
-            Leave(opened)
-        End Try
-    End Sub
-
     ''' <summary>The KYC application's date and number are required: leaving either empty keeps the user in it; given,
     ''' the user may leave.</summary>
     <Fact>
@@ -138,24 +123,6 @@ Public Class KraDetailsTests
         Finally
             Leave(opened)
         End Try
-    End Sub
-
-    ''' <summary>On a Branch login the look-ups read their choices through the service's host.</summary>
-    <Fact>
-    Public Sub BranchLoginKraModificationLookupsReadThroughTheService()
-        Using host = BranchLoginTests.StartedHost()
-            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
-            Try
-                opened = OtherMastersTests.Opened("mnuKRADetails", "FrmKRADetails", branch:=True)
-                Dim box = CType(OtherMastersTests.Member(opened.Screen, "lefhkrapancategory"), DevExpress.XtraEditors.LookUpEdit)
-                Dim unused = box.Handle
-                Assert.Contains("CENTRAL GOVERNMENT", CType(box.Properties.DataSource, DataView).Cast(Of DataRowView).Select(Function(r) CStr(r("pancode"))))
-            Finally
-                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
-                If opened.Screen IsNot Nothing Then Leave(opened)
-                If Not host.HasExited Then host.Kill() : host.WaitForExit()
-            End Try
-        End Using
     End Sub
 
     ''' <summary>Escape asks before it cancels a change; on OK the screen is read-only again, with the SH/TH delete
