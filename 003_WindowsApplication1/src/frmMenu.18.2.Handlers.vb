@@ -48,15 +48,4 @@ Partial Public Class frmMenu
         mnuCKYCConsentsetting.Enabled = False
     End Sub
 
-    Private Sub mnuCommDetailsMod_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuCommDetailsMod.ItemClick
-        ' The role key passed here is CommodityDetailsMod; the second argument is empty, as in
-        ' most commands in this file.
-        Const cModule As String = "CommodityDetailsMod"
-        Const cModule1 As String = ""
-        If Checkrole(cModule, cModule1) = False Then Exit Sub
-        frmCommodityDetMod.MdiParent = Me
-        frmCommodityDetMod.Show()
-        mnuCommDetailsMod.Enabled = False
-    End Sub
-
 End Class

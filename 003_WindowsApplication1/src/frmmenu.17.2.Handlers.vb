@@ -60,18 +60,6 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub mnuNSDLPOAmod_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
-        Dim pnAction As String = "NSDLPOAmod"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        frmNSDLPOAModification.MdiParent = Me
-        frmNSDLPOAModification.Show()
-        mnuNSDLPOAmod.Enabled = False
-    End Sub
-
     End Sub
 
     Private Sub mnuStockModifyLetter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuStockModifyLetter.ItemClick

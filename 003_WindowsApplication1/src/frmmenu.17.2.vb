@@ -85,6 +85,18 @@ Partial Public Class frmMenu
         oExcel.ShowDialog(Me)
     End Sub
 
+    Private Sub mnuNSDLPOAmod_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
+        Dim pnAction As String = "NSDLPOAmod"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+
+        frmNSDLPOAModification.MdiParent = Me
+        frmNSDLPOAModification.Show()
+        mnuNSDLPOAmod.Enabled = False
+    End Sub
+
     Private Sub mnuclmastmodification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclmastmodification.ItemClick
         frmClmastModification.MdiParent = Me
         frmClmastModification.Show()
