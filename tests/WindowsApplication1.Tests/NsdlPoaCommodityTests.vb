@@ -43,18 +43,57 @@ Public Class NsdlPoaCommodityTests
         CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
     End Sub
 
+    ''' <summary>The user moves to a column of the grid's row and types its value, as the grid's editors give it.</summary>
+    Private Shared Function Typing(view As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer, field As String, value As Object) As List(Of String)
+        Return LoginTests.Answering(Sub()
+                                        view.FocusedRowHandle = row
+                                        view.FocusedColumn = view.Columns(field)
+                                        If value IsNot Nothing Then view.SetRowCellValue(row, field, value)
+                                    End Sub)
+    End Function
+
+    ''' <summary>Browse finds the NSDL client with its holders, contact details and POA rows; Edit, a POA row added for
+    ''' the first holder (its name and activation date filled on leaving the POA id), the old one's DEL ticked and the
+    ''' mobile number changed with the contact fields unlocked, saved on Yes; Escape clears the form and Transmit in DP
+    ''' sends the modification.</summary>
     <Fact>
     Public Sub NsdlPoaModificationFindsAClientAndSavesAndTransmitsItsPoas()
         Dim menu = OtherMastersTests.LoggedInMenu()
         Try
             Dim screen = Opened(menu, "mnuNSDLPOAmod", "frmNSDLPOAModification")
-            Dim shown = Toolbar(screen, "Browse", "NSDLPOA1")
+            Toolbar(screen, "Browse", "NSDLPOA1")
             Assert.Equal("NSDLPOA1", CType(Member(screen, "ctxtClientCode"), Control).Text)
             Assert.Equal("SECOND HOLDER", CType(Member(screen, "ctxtSecondHolderName"), Control).Text)
             Assert.Equal("9800015301", CType(Member(screen, "ctxtNSDLMobile"), Control).Text)
             Dim view = CType(Member(screen, "grvwnsdlpoadet"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Equal("POACOR01", CStr(view.GetRowCellValue(0, "CPOAID")))
             Assert.Equal("ALPHA BROKING LTD", CStr(view.GetRowCellValue(0, "CPOANAME")))
+
+            Toolbar(screen, "Edit")
+            Typing(view, 0, "DEL", 1D)
+            Assert.Empty(Typing(view, 0, "DDEACTIVATIONDATE", Nothing))
+            Assert.Equal(2, view.RowCount)
+            For Each cell In {({"CHOLDERFLAG", "01"}), ({"CADDDELFLAG", "ADD"}), ({"CPOATYPE", "INDIVIDUAL"}), ({"CPOAID", "POAIND01"}), ({"CPOANAME", Nothing})}
+                Assert.Empty(Typing(view, 1, cell(0), cell(1)))
+            Next
+            Assert.Equal("RAVI KUMAR POA", CStr(view.GetRowCellValue(1, "CPOANAME")))
+            CType(Member(screen, "chkAllowEdit"), DevExpress.XtraEditors.CheckEdit).Checked = False
+            CType(Member(screen, "ctxtNSDLMobile"), Control).Text = "9811115301"
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim saved = Toolbar(screen, "Save")
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully (2 POA rows)"}, saved)
+                Assert.Single(ftp.Received)
+            End Using
+            Dim poas = Rows("select cholderflag, cadddelflag, cpoatype, cpoaid, dcreationdate from tblnsdlclpoa where ncommonclientnumber = 15301")
+            Assert.Equal("F A I POAIND01 " & Today.ToString("yyyy-MM-dd"), String.Join(" ", poas.Single().ItemArray.Select(Function(v) If(TypeOf v Is Date, CDate(v).ToString("yyyy-MM-dd"), CStr(v)))))
+            Assert.Equal("9811115301", CStr(Rows("select cmobilenumber from tblnsdlcldetails where ncommonclientnumber = 15301").Single()(0)))
+
+            Dim cleared = OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnKeyDown", Any).Invoke(screen, {New KeyEventArgs(Keys.Escape)}))
+            Assert.Equal({"Clear Form Details"}, cleared)
+            Dim transmit = CType(Member(screen, "btnTransmittoDP"), DevExpress.XtraEditors.SimpleButton)
+            Assert.True(transmit.Enabled)
+            Assert.Equal({"Do You Want To Transmit in DP", "Transmitted in DP"}, OtherMastersTests.Doing(Sub() transmit.PerformClick()))
+            Assert.Equal("T", CStr(Rows("select cpoamodified from tblnsdlcldetails where ncommonclientnumber = 15301").Single()(0)))
         Finally
             Leave(menu, "mnuNSDLPOAmod")
         End Try
