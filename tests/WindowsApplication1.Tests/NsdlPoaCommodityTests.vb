@@ -98,4 +98,47 @@ Public Class NsdlPoaCommodityTests
             Leave(menu, "mnuNSDLPOAmod")
         End Try
     End Sub
+
+    ''' <summary>Browse finds the client with its categories and the commodity items of the L&amp;D master (those it deals
+    ''' in flagged Y); Edit, another item flagged Yes and the commodity category changed, saved on Yes (the file by FTP);
+    ''' Transmit in LD sends the rows.</summary>
+    <Fact>
+    Public Sub CommodityDetailsModificationSavesAndTransmitsTheClientsItems()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim screen = Opened(menu, "mnuCommDetailsMod", "frmCommodityDetMod")
+            Toolbar(screen, "Browse", "COMMOD1")
+            Assert.Equal("LDCOM1", CType(Member(screen, "ctxtLdCode"), Control).Text)
+            Assert.Equal("HED", CStr(CType(Member(screen, "leldcommoditycategory"), DevExpress.XtraEditors.LookUpEdit).EditValue))
+            Dim view = CType(Member(screen, "grvwldcommoditydet"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim flags = Function() Enumerable.Range(0, view.RowCount).ToDictionary(Function(r) CStr(view.GetRowCellValue(r, "CCOMMODITYITEM")), Function(r) CStr(view.GetRowCellValue(r, "CFLAG")))
+            Assert.Equal("Y", flags()("GOLD"))
+            Assert.Equal("N", flags()("SILVER"))
+
+            Toolbar(screen, "Edit")
+            Dim silver = Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "CCOMMODITYITEM")) = "SILVER")
+            Typing(view, silver, "CFLAG", "Y")
+            CType(Member(screen, "leldcommoditycategory"), DevExpress.XtraEditors.LookUpEdit).EditValue = "SPC"
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Dim saved = Toolbar(screen, "Save")
+                Assert.Equal("Do You Want To Save", saved(0))
+                Assert.StartsWith("Record Saved Successfully", saved(1))
+                Assert.Single(ftp.Received)
+            End Using
+            Dim items = Rows("select ccommodityitem, cflag from tblldclcommodityitems where ncommonclientnumber = 15311").ToDictionary(Function(r) CStr(r(0)), Function(r) CStr(r(1)))
+            Assert.Equal("Y", items("SILVER"))
+            Assert.Equal("Y", items("GOLD"))
+            Assert.Equal("N", items("GUARSEED"))
+            Assert.Equal("SPC", CStr(Rows("select ccommoditycategory from tblldcldpbank where ncommonclientnumber = 15311").Single()(0)))
+            Assert.Equal("Y", flags()("SILVER"))
+
+            Dim transmit = CType(Member(screen, "btnTransmitInLD"), DevExpress.XtraEditors.SimpleButton)
+            Dim sent = OtherMastersTests.Doing(Sub() transmit.PerformClick())
+            Assert.Equal("Do You Want To Transmit In Ld", sent(0))
+            Assert.StartsWith("Transmitted in LD", sent(1))
+            Assert.Equal("Y", CStr(Rows("select ccommoditytransmitted from tblldcldpbank where ncommonclientnumber = 15311").Single()(0)))
+        Finally
+            Leave(menu, "mnuCommDetailsMod")
+        End Try
+    End Sub
 End Class
