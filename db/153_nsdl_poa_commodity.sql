@@ -21,7 +21,7 @@ INSERT INTO zensatro.tblnsdlpoa (cdpid, cpoaid, cpoastatus, cpoaname, cpoashortn
 ('IN300000', 'POAIND01', 'A', 'RAVI KUMAR POA', 'RAVI', DATE '2025-04-01', 'I'),
 ('IN300000', 'POACOR01', 'A', 'ALPHA BROKING LTD', 'ALPHA', DATE '2025-04-01', 'C'),
 ('IN300000', 'POACOR02', 'A', 'BETA SECURITIES LTD', 'BETA', DATE '2025-04-01', 'C');
-INSERT INTO zensatro.tblnsdlpoasign VALUES ('IN300000', 'POACOR01', '00000000', 'Y', decode('89504e470d0a1a0a', 'hex'));
+INSERT INTO zensatro.tblnsdlpoasign VALUES ('IN300000', 'POACOR01', '00000000', 'Y', decode('89504e470d0a1a0a0000000d49484452000000010000000108000000003a7e9b550000000a49444154789c636000000002000148afa4710000000049454e44ae426082', 'hex'));
 
 -- Client NSDLPOA1 (common number 15301): an NSDL account with a second holder and one corporate POA of its first holder.
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus) VALUES

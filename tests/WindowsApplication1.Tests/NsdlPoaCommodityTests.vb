@@ -141,4 +141,27 @@ Public Class NsdlPoaCommodityTests
             Leave(menu, "mnuCommDetailsMod")
         End Try
     End Sub
+
+    ''' <summary>The POA signature display as the client master's NSDL tab opens it (setpara with the client's number,
+    ''' name and holder, then Show): it lists the holder's active POAs with a signature, and a click on one shows it.</summary>
+    <Fact>
+    Public Sub PoaSignatureDisplayListsTheHoldersPoasAndShowsTheSignatureClicked()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim display As New WindowsApplication1.frmNSDLPOASignDisplay()
+        Try
+            display.setpara(15301, "NSDL POA CLIENT", "F")
+            Assert.Empty(LoginTests.Answering(Sub() display.Show()))
+            Assert.Equal("NSDL POA CLIENT", CType(Member(display, "lblclientname"), Control).Text)
+            Dim view = CType(Member(display, "grVWNSDLpoaDet"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal(1, view.RowCount)
+            Assert.Equal("POACOR01", CStr(view.GetRowCellValue(0, "CPOAID")))
+            Dim rows = CType(Member(display, "grConNSDLpoaDet"), Control).Controls.OfType(Of DataGridView)().Single()
+            Dim click As New DataGridViewCellMouseEventArgs(0, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+            Assert.Empty(LoginTests.Answering(Sub() GetType(DataGridView).GetMethod("OnCellMouseClick", Any).Invoke(rows, {click})))
+            Assert.NotNull(CType(Member(display, "PicNSDLpoasign"), DevExpress.XtraEditors.PictureEdit).EditValue)
+        Finally
+            display.Dispose()
+            Leave(menu, "mnuNSDLPOAmod")
+        End Try
+    End Sub
 End Class
