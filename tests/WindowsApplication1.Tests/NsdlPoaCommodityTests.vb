@@ -164,4 +164,31 @@ Public Class NsdlPoaCommodityTests
             Leave(menu, "mnuNSDLPOAmod")
         End Try
     End Sub
+
+    ''' <summary>Leaving the POA id of a row: the POA id a holder already has under that POA type is refused and
+    ''' cleared; one the POA master doesn't know is refused and gets no name.</summary>
+    <Fact>
+    Public Sub NsdlPoaModificationRefusesAPoaIdTheHolderHasOrTheMasterLacks()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim screen = Opened(menu, "mnuNSDLPOAmod", "frmNSDLPOAModification")
+            Toolbar(screen, "Browse", "NSDLPOA1")
+            Dim view = CType(Member(screen, "grvwnsdlpoadet"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Toolbar(screen, "Edit")
+            Typing(view, 0, "DCREATIONDATE", Nothing)
+            Typing(view, 0, "DDEACTIVATIONDATE", Nothing)
+            For Each cell In {({"CHOLDERFLAG", "01"}), ({"CADDDELFLAG", "ADD"}), ({"CPOATYPE", "CORPORATE"}), ({"CPOAID", "POACOR01"})}
+                Typing(view, 1, cell(0), cell(1))
+            Next
+            Dim shown = Typing(view, 1, "CPOANAME", Nothing)
+            Assert.Equal({"ZENSATRO - NSDL POA Modification"}, shown)
+            Assert.Equal("", CStr(view.GetRowCellValue(1, "CPOAID")))
+
+            Typing(view, 1, "CPOAID", "POAXXX99")
+            Assert.Equal({"ZENSATRO - NSDL POA Modification"}, Typing(view, 1, "CPOANAME", Nothing))
+            Assert.Equal("", Convert.ToString(view.GetRowCellValue(1, "CPOANAME")))
+        Finally
+            Leave(menu, "mnuNSDLPOAmod")
+        End Try
+    End Sub
 End Class
