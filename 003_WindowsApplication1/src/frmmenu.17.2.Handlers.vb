@@ -22,12 +22,6 @@ Partial Public Class frmMenu
         mnuPOAmodification.Enabled = False
     End Sub
 
-    Private Sub mnuInstitutionalClient_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstitutionalClient.ItemClick
-        frmInstitutionalClient.MdiParent = Me
-        frmInstitutionalClient.Show()
-        mnuInstitutionalClient.Enabled = False
-    End Sub
-
     Private Sub mnuCddModification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCddModification.ItemClick
         FrmCDDModification.MdiParent = Me
         FrmCDDModification.Show()

@@ -31,6 +31,12 @@ Partial Public Class frmMenu
         mnuSTCIwmsReport.Enabled = False
     End Sub
 
+    Private Sub mnuInstitutionalClient_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstitutionalClient.ItemClick
+        frmInstitutionalClient.MdiParent = Me
+        frmInstitutionalClient.Show()
+        mnuInstitutionalClient.Enabled = False
+    End Sub
+
     Private Sub mnuRptUtiUIDAuth_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUtiUIDAuth.ItemClick
         ' A new frmRptAll is created on each click, so the item is never disabled and several of
         ' these reports can be open side by side.

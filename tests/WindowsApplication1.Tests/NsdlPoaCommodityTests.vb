@@ -1,8 +1,8 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' NSDL POA Modification, its POA signature display and Commodity Details Modification (group A2-KYC-modification,
-' issue 30) as frmMenu opens them for the seeded user after an HO login, driven through their own toolbars and buttons
+' NSDL POA Modification, its POA signature display, Commodity Details Modification and Institutional Client
+' Modification (group A2-KYC-modification, issue 30) as frmMenu opens them for the seeded user after an HO login, driven through their own toolbars and buttons
 ' against the local database (db/start.sh, db/153_nsdl_poa_commodity.sql: clients NSDLPOA1 and COMMOD1). Saves send
 ' their file by FTP (AdminUtilitiesTests.FtpReceiver). Needs an X display.
 Public Class NsdlPoaCommodityTests
@@ -189,6 +189,22 @@ Public Class NsdlPoaCommodityTests
             Assert.Equal("", Convert.ToString(view.GetRowCellValue(1, "CPOANAME")))
         Finally
             Leave(menu, "mnuNSDLPOAmod")
+        End Try
+    End Sub
+
+    ''' <summary>Institutional Client Modification opens with the controls its field pieces declare laid out on it (its
+    ''' code pieces, other programs', stay out of the build: it has no toolbar or job here).</summary>
+    <Fact>
+    Public Sub InstitutionalClientModificationOpensWithItsControls()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim screen = Opened(menu, "mnuInstitutionalClient", "frmInstitutionalClient")
+            Assert.False(CType(Member(menu, "mnuInstitutionalClient"), DevExpress.XtraBars.BarItem).Enabled)
+            Assert.Same(screen, CType(Member(screen, "CtxtldClientcode"), Control).FindForm())
+            Assert.Same(CType(Member(screen, "GrvwInstitutional"), Object), CType(Member(screen, "GrConInstitutional"), DevExpress.XtraGrid.GridControl).MainView)
+            Assert.Contains(CType(Member(screen, "grcolexchange"), DevExpress.XtraGrid.Columns.GridColumn), CType(Member(screen, "GrvwInstitutional"), DevExpress.XtraGrid.Views.Grid.GridView).Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)())
+        Finally
+            Leave(menu, "mnuInstitutionalClient")
         End Try
     End Sub
 End Class
