@@ -101,11 +101,17 @@ Public Class NsdlPoaCommodityTests
 
     ''' <summary>Browse finds the client with its categories and the commodity items of the L&amp;D master (those it deals
     ''' in flagged Y); Edit, another item flagged Yes and the commodity category changed, saved on Yes (the file by FTP);
-    ''' Transmit in LD sends the rows.</summary>
-    <Fact>
-    Public Sub CommodityDetailsModificationSavesAndTransmitsTheClientsItems()
-        Dim menu = OtherMastersTests.LoggedInMenu()
+    ''' Transmit in LD sends the rows; after an HO login and after a Branch login, whose calls go through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub CommodityDetailsModificationSavesAndTransmitsTheClientsItems(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu = OtherMastersTests.LoggedInMenu(branch)
         Try
+            ' The client as db/153 seeds it, whichever login ran this first.
+            ReportsTests.Execute("update tblldcldpbank set ccommoditycategory = 'HED', ccommoditytransmitted = null where ncommonclientnumber = 15311")
+            ReportsTests.Execute("delete from tblldclcommodityitems where ncommonclientnumber = 15311 and ccommodityitem <> 'GOLD'")
             Dim screen = Opened(menu, "mnuCommDetailsMod", "frmCommodityDetMod")
             Toolbar(screen, "Browse", "COMMOD1")
             Assert.Equal("LDCOM1", CType(Member(screen, "ctxtLdCode"), Control).Text)
@@ -139,6 +145,8 @@ Public Class NsdlPoaCommodityTests
             Assert.Equal("Y", CStr(Rows("select ccommoditytransmitted from tblldcldpbank where ncommonclientnumber = 15311").Single()(0)))
         Finally
             Leave(menu, "mnuCommDetailsMod")
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
         End Try
     End Sub
 
