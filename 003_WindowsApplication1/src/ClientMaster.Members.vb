@@ -161,6 +161,35 @@ Friend Module ClientMasterLayout
         lc.ResumeLayout(False)
     End Sub
 
+    ''' <summary>For a form whose designer pieces declare its controls but hold no InitializeComponent: makes every
+    ''' component the pieces declare (their WithEvents properties), lays the controls out in LayoutControl1 (Lay) and
+    ''' puts the named bar and the four dock controls on the form's brMainMenu.</summary>
+    Friend Sub LayDesignerParts(owner As Form, bar As String)
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly
+        Dim t = owner.GetType()
+        Dim parts As New List(Of Object), names As New List(Of String)
+        For Each prop In t.GetProperties(flags)
+            If Not GetType(System.ComponentModel.Component).IsAssignableFrom(prop.PropertyType) OrElse t.GetField("_" & prop.Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing Then Continue For
+            Dim part = Activator.CreateInstance(prop.PropertyType)
+            prop.SetValue(owner, part)
+            If Not TypeOf part Is DevExpress.XtraBars.BarDockControl AndAlso Not TypeOf part Is DevExpress.XtraBars.BarManager AndAlso Not TypeOf part Is DevExpress.XtraBars.Bar AndAlso prop.Name <> "LayoutControl1" Then
+                parts.Add(part)
+                names.Add(prop.Name)
+            End If
+        Next
+        Dim member = Function(name As String) t.GetProperty(name, flags).GetValue(owner)
+        Lay(owner, member("LayoutControl1"), Nothing, parts.ToArray(), names.ToArray())
+        Dim manager = CType(member("brMainMenu"), DevExpress.XtraBars.BarManager)
+        For Each name In {"barDockControlTop", "barDockControlBottom", "barDockControlLeft", "barDockControlRight"}
+            Dim loDock = CType(member(name), DevExpress.XtraBars.BarDockControl)
+            manager.DockControls.Add(loDock)
+            owner.Controls.Add(loDock)
+        Next
+        CType(member("barDockControlTop"), Control).Dock = DockStyle.Top
+        manager.Bars.Add(CType(member(bar), DevExpress.XtraBars.Bar))
+        manager.Form = owner
+    End Sub
+
     ''' <summary>Gives a view the columns of these field names that the screen's code reads and the lost designer held.</summary>
     Friend Sub Fields(view As DevExpress.XtraGrid.Views.Grid.GridView, ParamArray names As String())
         For Each name In names

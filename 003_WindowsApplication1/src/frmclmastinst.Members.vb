@@ -23,29 +23,12 @@ Partial Public Class frmclmastinst
     End Function
 
     ' The designer pieces declare the controls but no piece holds their InitializeComponent: it makes every control
-    ' the pieces declare, puts the toolbar's bar on the form and lays the others out (ClientMasterLayout.Lay), and
+    ' the pieces declare, puts the toolbar's bar on the form and lays the others out (ClientMasterLayout.LayDesignerParts), and
     ' gives the helpers and repository editors the code reads under its other names the ones the form makes.
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim parts As New List(Of Object), names As New List(Of String)
-        For Each prop In GetType(frmclmastinst).GetProperties(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly)
-            If Not GetType(System.ComponentModel.Component).IsAssignableFrom(prop.PropertyType) OrElse GetType(frmclmastinst).GetField("_" & prop.Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing Then Continue For
-            Dim part = Activator.CreateInstance(prop.PropertyType)
-            prop.SetValue(Me, part)
-            If Not TypeOf part Is DevExpress.XtraBars.BarDockControl AndAlso Not TypeOf part Is DevExpress.XtraBars.BarManager AndAlso Not TypeOf part Is DevExpress.XtraBars.Bar AndAlso part IsNot LayoutControl1 Then
-                parts.Add(part)
-                names.Add(prop.Name)
-            End If
-        Next
         Me.SuspendLayout()
-        ClientMasterLayout.Lay(Me, LayoutControl1, Nothing, parts.ToArray(), names.ToArray())
-        For Each loDock In {barDockControlTop, barDockControlBottom, barDockControlLeft, barDockControlRight}
-            brMainMenu.DockControls.Add(loDock)
-            Me.Controls.Add(loDock)
-        Next
-        barDockControlTop.Dock = DockStyle.Top
-        brMainMenu.Bars.Add(Bar5)
-        brMainMenu.Form = Me
+        ClientMasterLayout.LayDesignerParts(Me, "Bar5")
         Me.ClientSize = New Size(1000, 600)
         Me.Name = "frmclmastinst"
         Me.Text = "Institutional Client Master"
