@@ -36,6 +36,13 @@ Public Class NsdlPoaCommodityTests
         Return CType(call_.Invoke(Nothing, args), DataTable).Rows.Cast(Of DataRow).ToList()
     End Function
 
+    ''' <summary>Client NSDLPOA1's POA rows and contact details as db/153 seeds them, whichever test ran first.</summary>
+    Private Shared Sub SeededNsdlClient()
+        ReportsTests.Execute("delete from tblnsdlclpoa where ncommonclientnumber = 15301")
+        ReportsTests.Execute("insert into tblnsdlclpoa values (15301, 'IN300000', 'F', 'A', 'C', 'POACOR01', date '2025-05-01', null)")
+        ReportsTests.Execute("update tblnsdlcldetails set cmobilenumber = '9800015301', cpoamodified = null where ncommonclientnumber = 15301")
+    End Sub
+
     Private Shared Sub Leave(menu As WindowsApplication1.frmMenu, item As String)
         For Each f In menu.MdiChildren
             f.Dispose()
@@ -60,6 +67,7 @@ Public Class NsdlPoaCommodityTests
     Public Sub NsdlPoaModificationFindsAClientAndSavesAndTransmitsItsPoas()
         Dim menu = OtherMastersTests.LoggedInMenu()
         Try
+            SeededNsdlClient()
             Dim screen = Opened(menu, "mnuNSDLPOAmod", "frmNSDLPOAModification")
             Toolbar(screen, "Browse", "NSDLPOA1")
             Assert.Equal("NSDLPOA1", CType(Member(screen, "ctxtClientCode"), Control).Text)
@@ -157,6 +165,7 @@ Public Class NsdlPoaCommodityTests
         Dim menu = OtherMastersTests.LoggedInMenu()
         Dim display As New WindowsApplication1.frmNSDLPOASignDisplay()
         Try
+            SeededNsdlClient()
             display.setpara(15301, "NSDL POA CLIENT", "F")
             Assert.Empty(LoginTests.Answering(Sub() display.Show()))
             Assert.Equal("NSDL POA CLIENT", CType(Member(display, "lblclientname"), Control).Text)
@@ -179,6 +188,7 @@ Public Class NsdlPoaCommodityTests
     Public Sub NsdlPoaModificationRefusesAPoaIdTheHolderHasOrTheMasterLacks()
         Dim menu = OtherMastersTests.LoggedInMenu()
         Try
+            SeededNsdlClient()
             Dim screen = Opened(menu, "mnuNSDLPOAmod", "frmNSDLPOAModification")
             Toolbar(screen, "Browse", "NSDLPOA1")
             Dim view = CType(Member(screen, "grvwnsdlpoadet"), DevExpress.XtraGrid.Views.Grid.GridView)
