@@ -62,10 +62,13 @@ Public Class NsdlPoaCommodityTests
     ''' <summary>Browse finds the NSDL client with its holders, contact details and POA rows; Edit, a POA row added for
     ''' the first holder (its name and activation date filled on leaving the POA id), the old one's DEL ticked and the
     ''' mobile number changed with the contact fields unlocked, saved on Yes; Escape clears the form and Transmit in DP
-    ''' sends the modification.</summary>
-    <Fact>
-    Public Sub NsdlPoaModificationFindsAClientAndSavesAndTransmitsItsPoas()
-        Dim menu = OtherMastersTests.LoggedInMenu()
+    ''' sends the modification; after an HO login and after a Branch login through the service's host.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub NsdlPoaModificationFindsAClientAndSavesAndTransmitsItsPoas(branch As Boolean)
+        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim menu = OtherMastersTests.LoggedInMenu(branch)
         Try
             SeededNsdlClient()
             Dim screen = Opened(menu, "mnuNSDLPOAmod", "frmNSDLPOAModification")
@@ -104,6 +107,8 @@ Public Class NsdlPoaCommodityTests
             Assert.Equal("T", CStr(Rows("select cpoamodified from tblnsdlcldetails where ncommonclientnumber = 15301").Single()(0)))
         Finally
             Leave(menu, "mnuNSDLPOAmod")
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+            If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
         End Try
     End Sub
 
