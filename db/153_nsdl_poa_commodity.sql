@@ -96,15 +96,15 @@ CREATE TABLE IF NOT EXISTS zensatro.tbllduccsubcategory (csubcatcode varchar(10)
 INSERT INTO zensatro.tbllduccsubcategory VALUES ('0101', 'RESIDENT INDIVIDUAL'), ('0102', 'NRI');
 CREATE TABLE IF NOT EXISTS zensatro.tblldcommcategory (ccategorycode varchar(10), ccategorydesc varchar(100));
 INSERT INTO zensatro.tblldcommcategory VALUES ('HED', 'HEDGER'), ('SPC', 'SPECULATOR');
-INSERT INTO zensatro.tblcommodityitem VALUES ('MCX', 'GOLD'), ('MCX', 'SILVER'), ('NCDEX', 'GUARSEED');
 
--- Client COMMOD1 (common number 15311), transmitted, of firm F01, a hedger dealing in gold.
+-- Client COMMOD1 (common number 15311), transmitted, of firm F01, a hedger dealing in copper (the L&D commodity
+-- master, tblcommodityitem, is the commodity master screen's: db/118 leaves it empty).
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus) VALUES
 (15311, 'COMMOD1', 'COMMODITY CLIENT', 1, 'T');
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cfirmnumber, cowncode, cterminalid) VALUES (15311, 'F01', 'LDCOM1', 'T154');
 INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cuccclientcategory, cuccclientsubcategory, ccommoditycategory)
 VALUES (15311, 'F01', 'INDIVIDUAL', '0101', 'HED');
-INSERT INTO zensatro.tblldclcommodityitems VALUES (15311, 'MCX', 'GOLD', 'Y');
+INSERT INTO zensatro.tblldclcommodityitems VALUES (15311, 'MCX', 'COPPER', 'Y');
 
 -- Save (the rows in the file sent by FTP, ITEM|FLAG|EXCHANGE a line, "||||" ending it) and Transmit in LD (the rows
 -- inline, EXCHANGE~ITEM~FLAG~ each ended by "|"): the client's items and its two categories are replaced; transmit marks

@@ -1,6 +1,7 @@
 ' Members that the built pieces of the NSDL POA modification and commodity details modification screens name and
 ' no file of their version holds: the designer's component container (declared in the other version's field piece),
-' the procedure parameters' separator and the event types of the private events their field pieces declare, which nothing raises or handles.
+' the procedure parameters' separator and the event types of the private events their field pieces declare, which
+' nothing raises or handles.
 
 Partial Class frmNSDLPOAModification
     Private components As System.ComponentModel.IContainer

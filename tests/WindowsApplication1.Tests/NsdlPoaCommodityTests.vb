@@ -122,21 +122,23 @@ Public Class NsdlPoaCommodityTests
         Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
         Dim menu = OtherMastersTests.LoggedInMenu(branch)
         Try
-            ' The client as db/153 seeds it, whichever login ran this first.
+            ' The client as db/153 seeds it, whichever login ran this first, and the L&D commodity master's items (the
+            ' commodity master screen's, removed again at the end).
             ReportsTests.Execute("update tblldcldpbank set ccommoditycategory = 'HED', ccommoditytransmitted = null where ncommonclientnumber = 15311")
-            ReportsTests.Execute("delete from tblldclcommodityitems where ncommonclientnumber = 15311 and ccommodityitem <> 'GOLD'")
+            ReportsTests.Execute("delete from tblldclcommodityitems where ncommonclientnumber = 15311 and ccommodityitem <> 'COPPER'")
+            ReportsTests.Execute("insert into tblcommodityitem values ('MCX', 'COPPER'), ('MCX', 'ZINC'), ('NCDEX', 'GUARSEED')")
             Dim screen = Opened(menu, "mnuCommDetailsMod", "frmCommodityDetMod")
             Toolbar(screen, "Browse", "COMMOD1")
             Assert.Equal("LDCOM1", CType(Member(screen, "ctxtLdCode"), Control).Text)
             Assert.Equal("HED", CStr(CType(Member(screen, "leldcommoditycategory"), DevExpress.XtraEditors.LookUpEdit).EditValue))
             Dim view = CType(Member(screen, "grvwldcommoditydet"), DevExpress.XtraGrid.Views.Grid.GridView)
             Dim flags = Function() Enumerable.Range(0, view.RowCount).ToDictionary(Function(r) CStr(view.GetRowCellValue(r, "CCOMMODITYITEM")), Function(r) CStr(view.GetRowCellValue(r, "CFLAG")))
-            Assert.Equal("Y", flags()("GOLD"))
-            Assert.Equal("N", flags()("SILVER"))
+            Assert.Equal("Y", flags()("COPPER"))
+            Assert.Equal("N", flags()("ZINC"))
 
             Toolbar(screen, "Edit")
-            Dim silver = Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "CCOMMODITYITEM")) = "SILVER")
-            Typing(view, silver, "CFLAG", "Y")
+            Dim zinc = Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "CCOMMODITYITEM")) = "ZINC")
+            Typing(view, zinc, "CFLAG", "Y")
             CType(Member(screen, "leldcommoditycategory"), DevExpress.XtraEditors.LookUpEdit).EditValue = "SPC"
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
                 Dim saved = Toolbar(screen, "Save")
@@ -145,11 +147,11 @@ Public Class NsdlPoaCommodityTests
                 Assert.Single(ftp.Received)
             End Using
             Dim items = Rows("select ccommodityitem, cflag from tblldclcommodityitems where ncommonclientnumber = 15311").ToDictionary(Function(r) CStr(r(0)), Function(r) CStr(r(1)))
-            Assert.Equal("Y", items("SILVER"))
-            Assert.Equal("Y", items("GOLD"))
+            Assert.Equal("Y", items("ZINC"))
+            Assert.Equal("Y", items("COPPER"))
             Assert.Equal("N", items("GUARSEED"))
             Assert.Equal("SPC", CStr(Rows("select ccommoditycategory from tblldcldpbank where ncommonclientnumber = 15311").Single()(0)))
-            Assert.Equal("Y", flags()("SILVER"))
+            Assert.Equal("Y", flags()("ZINC"))
 
             Dim transmit = CType(Member(screen, "btnTransmitInLD"), DevExpress.XtraEditors.SimpleButton)
             Dim sent = OtherMastersTests.Doing(Sub() transmit.PerformClick())
@@ -157,6 +159,7 @@ Public Class NsdlPoaCommodityTests
             Assert.StartsWith("Transmitted in LD", sent(1))
             Assert.Equal("Y", CStr(Rows("select ccommoditytransmitted from tblldcldpbank where ncommonclientnumber = 15311").Single()(0)))
         Finally
+            ReportsTests.Execute("delete from tblcommodityitem where ccommodityitem in ('COPPER', 'ZINC', 'GUARSEED')")
             Leave(menu, "mnuCommDetailsMod")
             GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
             If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
