@@ -8,24 +8,8 @@ Imports DevExpress.XtraSplashScreen
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuInstitutionalClient_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstitutionalClient.ItemClick
-        frmInstitutionalClient.MdiParent = Me
-        frmInstitutionalClient.Show()
-        mnuInstitutionalClient.Enabled = False
     End Sub
 
-    End Sub
-
-    Private Sub mnuNSDLPOAmod_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
-        Dim pnAction As String = "NSDLPOAmod"
-        Dim pnReason As String = ""
-        If (Checkrole(pnAction, pnReason) = False) Then
-            Exit Sub
-        End If
-
-        frmNSDLPOAModification.MdiParent = Me
-        frmNSDLPOAModification.Show()
-        mnuNSDLPOAmod.Enabled = False
     End Sub
 
     End Sub

@@ -45,6 +45,12 @@ Partial Public Class frmMenu
         mnuSTCIwmsReport.Enabled = False
     End Sub
 
+    Private Sub mnuInstitutionalClient_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuInstitutionalClient.ItemClick
+        frmInstitutionalClient.MdiParent = Me
+        frmInstitutionalClient.Show()
+        mnuInstitutionalClient.Enabled = False
+    End Sub
+
     Private Sub mnuRptUtiUIDAuth_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptUtiUIDAuth.ItemClick
         ' A new frmRptAll is created on each click, so the item is never disabled and several of
         ' these reports can be open side by side.
@@ -97,6 +103,18 @@ Partial Public Class frmMenu
         ' disabling. A modal form cannot be an MDI child, which is why MdiParent is never set
         ' here.
         oExcel.ShowDialog(Me)
+    End Sub
+
+    Private Sub mnuNSDLPOAmod_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
+        Dim pnAction As String = "NSDLPOAmod"
+        Dim pnReason As String = ""
+        If (Checkrole(pnAction, pnReason) = False) Then
+            Exit Sub
+        End If
+
+        frmNSDLPOAModification.MdiParent = Me
+        frmNSDLPOAModification.Show()
+        mnuNSDLPOAmod.Enabled = False
     End Sub
 
     Private Sub mnuclmastmodification_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclmastmodification.ItemClick
