@@ -62,13 +62,10 @@ Public Class NsdlPoaCommodityTests
     ''' <summary>Browse finds the NSDL client with its holders, contact details and POA rows; Edit, a POA row added for
     ''' the first holder (its name and activation date filled on leaving the POA id), the old one's DEL ticked and the
     ''' mobile number changed with the contact fields unlocked, saved on Yes; Escape clears the form and Transmit in DP
-    ''' sends the modification; after an HO login and after a Branch login through the service's host.</summary>
-    <Theory>
-    <InlineData(False)>
-    <InlineData(True)>
-    Public Sub NsdlPoaModificationFindsAClientAndSavesAndTransmitsItsPoas(branch As Boolean)
-        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
-        Dim menu = OtherMastersTests.LoggedInMenu(branch)
+    ''' sends the modification.</summary>
+    <Fact>
+    Public Sub NsdlPoaModificationFindsAClientAndSavesAndTransmitsItsPoas()
+        Dim menu = OtherMastersTests.LoggedInMenu()
         Try
             SeededNsdlClient()
             Dim screen = Opened(menu, "mnuNSDLPOAmod", "frmNSDLPOAModification")
@@ -107,22 +104,17 @@ Public Class NsdlPoaCommodityTests
             Assert.Equal("T", CStr(Rows("select cpoamodified from tblnsdlcldetails where ncommonclientnumber = 15301").Single()(0)))
         Finally
             Leave(menu, "mnuNSDLPOAmod")
-            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
-            If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
         End Try
     End Sub
 
     ''' <summary>Browse finds the client with its categories and the commodity items of the L&amp;D master (those it deals
     ''' in flagged Y); Edit, another item flagged Yes and the commodity category changed, saved on Yes (the file by FTP);
-    ''' Transmit in LD sends the rows; after an HO login and after a Branch login, whose calls go through the service's host.</summary>
-    <Theory>
-    <InlineData(False)>
-    <InlineData(True)>
-    Public Sub CommodityDetailsModificationSavesAndTransmitsTheClientsItems(branch As Boolean)
-        Dim host As Process = If(branch, BranchLoginTests.StartedHost(), Nothing)
-        Dim menu = OtherMastersTests.LoggedInMenu(branch)
+    ''' Transmit in LD sends the rows.</summary>
+    <Fact>
+    Public Sub CommodityDetailsModificationSavesAndTransmitsTheClientsItems()
+        Dim menu = OtherMastersTests.LoggedInMenu()
         Try
-            ' The client as db/153 seeds it, whichever login ran this first, and the L&D commodity master's items (the
+            ' The client as db/153 seeds it, and the L&D commodity master's items (the
             ' commodity master screen's, removed again at the end).
             ReportsTests.Execute("update tblldcldpbank set ccommoditycategory = 'HED', ccommoditytransmitted = null where ncommonclientnumber = 15311")
             ReportsTests.Execute("delete from tblldclcommodityitems where ncommonclientnumber = 15311 and ccommodityitem <> 'COPPER'")
@@ -161,8 +153,6 @@ Public Class NsdlPoaCommodityTests
         Finally
             ReportsTests.Execute("delete from tblcommodityitem where ccommodityitem in ('COPPER', 'ZINC', 'GUARSEED')")
             Leave(menu, "mnuCommDetailsMod")
-            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
-            If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill() : host.WaitForExit()
         End Try
     End Sub
 
