@@ -7,13 +7,6 @@ Imports CCMAuthentication
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub mnuldglobalmodification_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldglobalmodification.ItemClick
-        MainformDisplay()
-        frmLDGlobalmodification.MdiParent = Me
-        frmLDGlobalmodification.Show()
-        mnuldglobalmodification.Enabled = False
-    End Sub
-
     Private Sub mnuaddmodifylet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuaddmodifylet.ItemClick
         ' frmComRptLet is one shared default instance behind the four letter items, so all four
         ' are disabled together. Otherwise a second item could overwrite pnMenuIndex on the form

@@ -98,6 +98,13 @@ Partial Public Class frmMenu
         mnucheckupdates.Enabled = False
     End Sub
 
+    Private Sub mnuldglobalmodification_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuldglobalmodification.ItemClick
+        MainformDisplay()
+        frmLDGlobalmodification.MdiParent = Me
+        frmLDGlobalmodification.Show()
+        mnuldglobalmodification.Enabled = False
+    End Sub
+
     Private Sub mnuSMSSetting_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSMSSetting.ItemClick
         Dim lcCAN As String = "SMSSetting"
         Dim lcDisplayname As String = ""
