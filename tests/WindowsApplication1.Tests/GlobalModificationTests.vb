@@ -74,4 +74,92 @@ Public Class GlobalModificationTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>Save with no field chosen says so; with a field but no client ticked, says that and changes nothing.</summary>
+    <Fact>
+    Public Sub SaveNeedsAFieldAndATickedClient()
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
+        Try
+            Choose(screen, "leldfirmname", "1")
+            Press(screen, "cmdRefresh")
+            Assert.Contains("Please Select Field to update", Press(screen, "cmdsave"))
+            Choose(screen, "leFieldList", 1D)
+            Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "ctrlCheckedit1").Checked = True
+            Assert.Contains("Please select record", Press(screen, "cmdsave"))
+            Assert.Equal(0, OtherMastersTests.Rows("select * from tblldcldetails where cecnflag is not null and ncommonclientnumber in (1511, 1512)").Rows.Count)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A file field (Introducer Code): the file chosen is sent to the server, whose procedure reads its lines
+    ''' (back-office code|firm|value) and keeps each value; the outcome of each line is listed, and Excel shows it.
+    ''' </summary>
+    <Fact>
+    Public Sub FileFieldIsImportedLineByLine()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "gm_introducer.txt")
+        IO.File.WriteAllText(file, "Backofficecode|Firm number|Introducer Code|" & vbCrLf & "GM1512|1|INT07|" & vbCrLf & "GM9999|1|INT08|" & vbCrLf)
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
+        Try
+            Choose(screen, "leFieldList", 62D)
+            Assert.Equal("Introducer Code", Member(Of Control)(screen, "lblImportFile").Text)
+            Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "tbpage").SelectedTabPage = Member(Of DevExpress.XtraTab.XtraTabPage)(screen, "tbpageSelectedfields")
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Press(screen, "btnImportFile", file)
+                Assert.Contains("gm_introducer.txt", ftp.Received)
+                Assert.Equal({"Do You Want To Save"}, Press(screen, "cmdsave"))
+            End Using
+            Assert.Equal("INT07", OtherMastersTests.Rows("select cintroducercode from tblldcldetails where ncommonclientnumber = 1512").Rows(0)(0))
+            Dim results = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwImportData")
+            Assert.Equal({"Client not found|GM9999", "Updated|GM1512"}, Enumerable.Range(0, results.RowCount).Select(Function(r) results.GetRowCellValue(r, "Status") & "|" & results.GetRowCellValue(r, "Client ID")).OrderBy(Function(x) x))
+            Assert.Contains("INT07", Press(screen, "cmdExcel"))
+        Finally
+            ReportsTests.Execute("update tblldcldetails set cintroducercode = null where ncommonclientnumber = 1512")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Import Client List: each code of the text file chosen ticks its client; the codes not listed are named.</summary>
+    <Fact>
+    Public Sub ClientListFileTicksItsClients()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "gm_clients.txt")
+        IO.File.WriteAllText(file, "GM1512" & vbCrLf & "ZZ404" & vbCrLf)
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
+        Try
+            Choose(screen, "leldfirmname", "1")
+            Press(screen, "cmdRefresh")
+            Assert.Contains("Client code not found : ZZ404, ", Press(screen, "cmdImportClientList", file))
+            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect")
+            Assert.Equal(1, CInt(grid.GetRowCellValue(grid.LocateByValue("LD Backoffice Code", "GM1512"), "Select")))
+            Assert.Equal(0, CInt(grid.GetRowCellValue(grid.LocateByValue("LD Backoffice Code", "GM1511"), "Select")))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>CDSL: the CDSL clients are listed (no firm), and a look-up field (Risk Category) is saved in the ticked one's CDSL details.</summary>
+    <Fact>
+    Public Sub LookupFieldIsSavedForTheTickedCdslClient()
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
+        Try
+            Choose(screen, "cboOption", "CDSL")
+            Assert.False(Member(Of Control)(screen, "leldfirmname").Enabled)
+            Press(screen, "cmdRefresh")
+            Tick(screen, "CDSL BOID", "1201090000001513")
+            Choose(screen, "leFieldList", 44D)
+            Choose(screen, "ctrlLookUpEdit1", "H")
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Assert.Contains("1 CDSL Record(s) Modified Successfully", Press(screen, "cmdsave"))
+            End Using
+            Assert.Equal("H", OtherMastersTests.Rows("select criskcategory from tblcdslcldetails where ncommonclientnumber = 1513").Rows(0)(0))
+        Finally
+            ReportsTests.Execute("update tblcdslcldetails set criskcategory = null where ncommonclientnumber = 1513")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
