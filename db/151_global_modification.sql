@@ -40,6 +40,7 @@ INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumb
 INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (1511, '1', 'HO'), (1512, '1', 'HO');
 INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber, cbranchcode, cclientboid) VALUES (1513, 'HO', '1201090000001513');
 INSERT INTO ldbo.famaccts (firmnumber, oowncode, fibsacct, brcode) VALUES ('1', 'FAM15', 'JOSHI FAMILY', 'HO');
+INSERT INTO zensatro.tblldclcommodityitems (ncommonclientnumber, cexchange, ccommodityitem, cflag) VALUES (1511, 'MCX', 'GOLDM', 'Y');
 
 -- The common numbers of the clients the screen ticked: its list file, sent into the import folder (utl_file_dir).
 CREATE FUNCTION zensatro.global_modification_clients(icclientlist varchar) RETURNS SETOF numeric

@@ -162,4 +162,34 @@ Public Class GlobalModificationTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+    ''' <summary>The field's sample file: its header line is written where the user saves it.</summary>
+    <Fact>
+    Public Sub SampleFileIsWrittenForTheField()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "gm_sample.txt")
+        IO.File.Delete(file)
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
+        Try
+            Choose(screen, "leFieldList", 62D)
+            OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.HyperLinkEdit)(screen, "hylnkSampleFile").ShowLink(), file:=file)
+            Assert.Equal("Backofficecode|Firm number|Introducer Code|", IO.File.ReadAllText(file).Trim())
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The master list of a code field (Commodity Items) is shown in the spreadsheet window.</summary>
+    <Fact>
+    Public Sub MasterListOfTheFieldIsShown()
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
+        Try
+            Choose(screen, "leFieldList", 72D)
+            Dim shown = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.HyperLinkEdit)(screen, "hylnkMaster").ShowLink())
+            Assert.Contains("Commodity Item", shown)
+            Assert.Contains("GOLDM", shown)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
