@@ -49,13 +49,18 @@ Public Class GlobalModificationTests
 
     ''' <summary>
     ''' L&amp;D: the firm's clients are listed, one is ticked and E Confirmation is saved for it; the ticked clients' list is sent
-    ''' to the server and the modification procedure sets the flag in that client's L&amp;D details only.
+    ''' to the server and the modification procedure sets the flag in that client's L&amp;D details only; on a Branch login
+    ''' through the service's host.
     ''' </summary>
-    <Fact>
-    Public Sub FlagIsSavedForTheTickedLdClient()
-        Dim opened = GlobalModificationTests.Opened()
-        Dim screen = opened.Screen
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub FlagIsSavedForTheTickedLdClient(branch As Boolean)
+        Dim host = If(branch, BranchLoginTests.StartedHost(), Nothing)
+        Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
         Try
+            opened = OtherMastersTests.Opened("mnuldglobalmodification", "frmLDGlobalmodification", branch)
+            Dim screen = opened.Screen
             Choose(screen, "leldfirmname", "1")
             Press(screen, "cmdRefresh")
             Assert.Equal({"GM1511", "GM1512"}, Listed(screen, "LD Backoffice Code").Where(Function(c) c.StartsWith("GM")))
@@ -70,8 +75,15 @@ Public Class GlobalModificationTests
             Assert.Equal("Y", OtherMastersTests.Rows("select cecnflag from tblldcldetails where ncommonclientnumber = 1511").Rows(0)(0))
             Assert.Equal(DBNull.Value, OtherMastersTests.Rows("select cecnflag from tblldcldetails where ncommonclientnumber = 1512").Rows(0)(0))
         Finally
-            ReportsTests.Execute("update tblldcldetails set cecnflag = null where ncommonclientnumber = 1511")
-            OtherMastersTests.Leave(opened)
+            If opened.Screen IsNot Nothing Then
+                ReportsTests.Execute("update tblldcldetails set cecnflag = null where ncommonclientnumber = 1511")
+                OtherMastersTests.Leave(opened)
+            End If
+            If host IsNot Nothing Then
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                host.Dispose()
+            End If
+            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
         End Try
     End Sub
 
