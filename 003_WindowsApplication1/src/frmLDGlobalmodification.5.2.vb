@@ -47,7 +47,7 @@ Partial Public Class frmLDGlobalmodification
                         ' the named providers.
                         lcstr = lcstr & " union all select '0' as ""NINTERNETSOFTWAREPROVIDER"", '' as ""INTSWNAME"" from dual "
                         .datasource = generalmodule.GetDataTable(lcstr)
-                        If .Properties.Columns.Count = 0 Then
+                        If .Columns.Count = 0 Then
                             .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("NINTERNETSOFTWAREPROVIDER", 10, "Intswprovider"))
                             .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("INTSWNAME", 10, "Intswprovider"))
                         End If
@@ -63,7 +63,7 @@ Partial Public Class frmLDGlobalmodification
                         lcstr = lcstr & "Select '1' as ""CLIENTSTATUS"",'Active' as ""CLSTATUS"" from dual union all select '2' as ""CLIENTSTATUS"",'Closed' as ""CLSTATUS""  from dual union all select '3' as ""CLIENTSTATUS"",'Dormant' as ""CLSTATUS""  from dual "
                         lcstr = lcstr & "union all select '4' as ""CLIENTSTATUS"",'Suspended' as ""CLSTATUS"" from dual "
                         .DataSource = generalmodule.GetDataTable(lcstr)
-                        If .Properties.Columns.Count = 0 Then
+                        If .Columns.Count = 0 Then
                             .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CLIENTSTATUS", 10, "Client_Status"))
                             .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CLSTATUS", 10, "Client_Status"))
                         End If
@@ -77,7 +77,7 @@ Partial Public Class frmLDGlobalmodification
                         ' saved as '1', N as '2' and O as '3'.
                         lcstr = lcstr & "Select '1' as ""BSDASTATUS"",'Y' as ""CLSTATUS"" from dual union all select '2' as ""BSDASTATUS"",'N' as ""CLSTATUS""  from dual union all select '3' as ""BSDASTATUS"",'O' as ""CLSTATUS""  from dual "
                         .datasource = generalmodule.GetDataTable(lcstr)
-                        If .Properties.Columns.Count = 0 Then
+                        If .Columns.Count = 0 Then
                             .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("BSDASTATUS", 10, "BSDA_Status"))
                             .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CLSTATUS", 10, "BSDA_Status"))
                         End If
@@ -91,7 +91,7 @@ Partial Public Class frmLDGlobalmodification
                         ' value for this picker is the name text. The rows are sorted by code.
                         lcstr = lcstr & " select distinct tblutiprofile.nprofilecode as ""PROFILECODE"",tblutiprofile.cprofilename as ""PROFILENAME"" from tblutiprofile order by nprofilecode"
                         .datasource = generalmodule.GetDataTable(lcstr)
-                        If .Properties.Columns.Count = 0 Then
+                        If .Columns.Count = 0 Then
                             .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("PROFILECODE", 10, "PROFILE"))
                             .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("PROFILENAME", 10, "PROFILE"))
                         End If
@@ -105,7 +105,7 @@ Partial Public Class frmLDGlobalmodification
                         lcstr = lcstr & "Select '3 in 1 Plus' as ""CSCHEMETYPE"" from dual union all select '3 in 1' as ""CSCHEMETYPE""  from dual union all select '2 in 1' as ""CSCHEMETYPE""  from dual "
                         lcstr = lcstr & "union all select'2 NDPMS FI' as ""CSCHEMETYPE"" from dual union all select '1 NDPMS EQUITY+FI' as ""CSCHEMETYPE""  from dual union all select 'NDPMS EQUITY)' as ""CSCHEMETYPE""  from dual "
                         .datasource = generalmodule.GetDataTable(lcstr)
-                        If .Properties.Columns.Count = 0 Then
+                        If .Columns.Count = 0 Then
                             .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CSCHEMETYPE", 10, "SCHEME_TYPE"))
 
                         End If
@@ -113,13 +113,13 @@ Partial Public Class frmLDGlobalmodification
                         .ValueMember = "CSCHEMETYPE"
                     End With
                 Case "RC/B2B"
-                    With lolookupedit.Properties
+                    With lolookupedit
                         If .Properties.DataSource Is Nothing = True Then
                             ' The aliases are unquoted, so Oracle returns them in upper case,
                             ' which matches the upper-case names used for the column and the
                             ' members below.
                             lcstr = lcstr & "Select 'B2B' as CCLIENTPAYCATEGORY from dual union all select 'R-C' as CCLIENTPAYCATEGORY from dual"
-                            .datasource = generalmodule.GetDataTable(lcstr)
+                            .Properties.datasource = generalmodule.GetDataTable(lcstr)
                             If .Properties.Columns.Count = 0 Then
                                 .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CCLIENTPAYCATEGORY", 10, "Pay Category"))
                             End If

@@ -204,4 +204,56 @@ Public Class GlobalModificationTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+    ''' <summary>
+    ''' The value typed for a text field is checked as the user leaves it: the demat payout status is one of AF, AR, AH and CH,
+    ''' the family code one of the firm's L&amp;D families (F2 lists them), the internet trading flag Y or N.
+    ''' </summary>
+    <Theory>
+    <InlineData(2, "XX", "Invalid Demat Payout Status Please Select AR or AH")>
+    <InlineData(2, "AR", Nothing)>
+    <InlineData(3, "NOFAM", "Enter Correct Family Code , Press F2 For help")>
+    <InlineData(3, "FAM15", Nothing)>
+    <InlineData(6, "Q", "Invalid Value , Please Select Y or N")>
+    Public Sub TypedValueIsCheckedForTheField(field As Integer, value As String, refused As String)
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
+        Try
+            Choose(screen, "leldfirmname", "1")
+            Assert.Empty(OtherMastersTests.Doing(Sub() Choose(screen, "leFieldList", CDec(field))))
+            Dim shown = OtherMastersTests.Doing(Sub() Choose(screen, "ctrlTextEdit1", value))
+            If refused Is Nothing Then Assert.Empty(shown) Else Assert.Equal({refused}, shown)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Exit, once confirmed, closes the screen and frees its menu item again.</summary>
+    <Fact>
+    Public Sub ExitClosesTheScreen()
+        Dim opened = GlobalModificationTests.Opened()
+        Try
+            Assert.Equal({"Do You Want To Exit"}, Press(opened.Screen, "cmdexit"))
+            Assert.True(opened.Screen.IsDisposed OrElse Not opened.Screen.Visible)
+            Assert.True(opened.Button.Enabled)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+    ''' <summary>A look-up field's choices are listed for the user to pick (the internet trading provider, the client status, RC/B2B).</summary>
+    <Theory>
+    <InlineData(6, "NINTERNETSOFTWAREPROVIDER", "INTSWNAME", "14-Rupee Seed")>
+    <InlineData(64, "CLIENTSTATUS", "CLSTATUS", "Dormant")>
+    <InlineData(16, "CCLIENTPAYCATEGORY", "CCLIENTPAYCATEGORY", "R-C")>
+    Public Sub LookupFieldListsItsChoices(field As Integer, valueMember As String, displayMember As String, choice As String)
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
+        Try
+            Assert.Empty(OtherMastersTests.Doing(Sub() Choose(screen, "leFieldList", CDec(field))))
+            Dim lookup = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "ctrlLookUpEdit1").Properties
+            Assert.Equal(valueMember, lookup.ValueMember)
+            Assert.Contains(CType(lookup.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) CStr(r(displayMember)) = choice)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
