@@ -41,6 +41,11 @@ INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcod
 INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber, cbranchcode, cclientboid) VALUES (1513, 'HO', '1201090000001513');
 INSERT INTO ldbo.famaccts (firmnumber, oowncode, fibsacct, brcode) VALUES ('1', 'FAM15', 'JOSHI FAMILY', 'HO');
 INSERT INTO zensatro.tblldclcommodityitems (ncommonclientnumber, cexchange, ccommodityitem, cflag) VALUES (1511, 'MCX', 'GOLDM', 'Y');
+-- The sub category and commodity category masters that the code fields' master link lists.
+CREATE TABLE zensatro.tbllduccsubcategory (csubcatcode varchar(10), csubcatdesc varchar(100));
+INSERT INTO zensatro.tbllduccsubcategory VALUES ('SC1', 'Individual Resident');
+CREATE TABLE zensatro.tblldcommcategory (ccategorycode varchar(10), ccategorydesc varchar(100));
+INSERT INTO zensatro.tblldcommcategory VALUES ('HE', 'Hedger');
 
 -- The common numbers of the clients the screen ticked: its list file, sent into the import folder (utl_file_dir).
 CREATE FUNCTION zensatro.global_modification_clients(icclientlist varchar) RETURNS SETOF numeric

@@ -190,16 +190,19 @@ Public Class GlobalModificationTests
         End Try
     End Sub
 
-    ''' <summary>The master list of a code field (Commodity Items) is shown in the spreadsheet window.</summary>
-    <Fact>
-    Public Sub MasterListOfTheFieldIsShown()
+    ''' <summary>The master list of a code field (commodity items, sub categories, commodity categories) is shown in the spreadsheet window.</summary>
+    <Theory>
+    <InlineData(72, "Commodity Item", "GOLDM")>
+    <InlineData(76, "Sub Category Code", "SC1")>
+    <InlineData(77, "Category Desc", "Hedger")>
+    Public Sub MasterListOfTheFieldIsShown(field As Integer, heading As String, code As String)
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Choose(screen, "leFieldList", 72D)
+            Choose(screen, "leFieldList", CDec(field))
             Dim shown = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.HyperLinkEdit)(screen, "hylnkMaster").ShowLink())
-            Assert.Contains("Commodity Item", shown)
-            Assert.Contains("GOLDM", shown)
+            Assert.Contains(heading, shown)
+            Assert.Contains(code, shown)
         Finally
             OtherMastersTests.Leave(opened)
         End Try
