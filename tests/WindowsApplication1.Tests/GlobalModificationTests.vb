@@ -259,4 +259,23 @@ Public Class GlobalModificationTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+    ''' <summary>Escape, once confirmed, clears the listed clients and the field chosen, leaving only Refresh to start again.</summary>
+    <Fact>
+    Public Sub EscapeClearsTheScreen()
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
+        Try
+            Choose(screen, "leldfirmname", "1")
+            Press(screen, "cmdRefresh")
+            Choose(screen, "leFieldList", 1D)
+            Dim escape = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Assert.Equal({"Clear Form Details"}, OtherMastersTests.Doing(Sub() escape.Invoke(screen, {New KeyEventArgs(Keys.Escape)})))
+            Assert.Equal(0, Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect").RowCount)
+            Assert.Null(Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFieldList").EditValue)
+            Assert.False(Member(Of Control)(screen, "cmdsave").Enabled)
+            Assert.True(Member(Of Control)(screen, "cmdRefresh").Enabled)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
