@@ -1,6 +1,6 @@
 -- Global modification (frmLDGlobalmodification, group A2-KYC-modification): the look-ups its fields list, the
 -- columns its modifications keep, the procedures its save runs (the L&D one, then the CDSL and NSDL ones of
--- pk_cdslmodifytransmit and pk_nsdlmodifytransmit) and two L&D clients of firm 1 and a CDSL client to modify.
+-- pk_cdslmodifytransmit and pk_nsdlmodifytransmit) and two L&D clients of firm 1, a CDSL and an NSDL client to modify.
 
 -- Look-ups of the CDSL billing frequency and CAS mode fields, the L&D sub groups and the CDSL and NSDL groups (F2).
 CREATE TABLE IF NOT EXISTS dpcdsl.tblbillingfrequencylookup (nbillingfrequency numeric, cbillingdescription varchar(100));
@@ -33,12 +33,14 @@ ALTER TABLE zensatro.tbltemprgrimpdata ADD COLUMN IF NOT EXISTS cdata5 varchar(4
     ADD COLUMN IF NOT EXISTS cdata7 varchar(4000), ADD COLUMN IF NOT EXISTS cdata8 varchar(4000);
 
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus) VALUES
-(1511, 'GM1511', 'ANAND JOSHI', 1, 'T'), (1512, 'GM1512', 'BHAVNA SHAH', 1, 'T'), (1513, 'GM1513', 'CHETAN RAO', 2, 'T');
-INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber) VALUES (1511, 'AAAPJ1511A'), (1512, 'AAAPS1512B'), (1513, 'AAAPR1513C');
+(1511, 'GM1511', 'ANAND JOSHI', 1, 'T'), (1512, 'GM1512', 'BHAVNA SHAH', 1, 'T'), (1513, 'GM1513', 'CHETAN RAO', 2, 'T'),
+(1514, 'GM1514', 'DEEPA IYER', 4, 'T');
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber) VALUES (1511, 'AAAPJ1511A'), (1512, 'AAAPS1512B'), (1513, 'AAAPR1513C'), (1514, 'AAAPI1514D');
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode, cterminalid) VALUES
 (1511, 'HO', '1', 'GM1511', 'T1511'), (1512, 'HO', '1', 'GM1512', 'T1512');
 INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (1511, '1', 'HO'), (1512, '1', 'HO');
 INSERT INTO zensatro.tblcdslcldetails (ncommonclientnumber, cbranchcode, cclientboid) VALUES (1513, 'HO', '1201090000001513');
+INSERT INTO zensatro.tblnsdlcldetails (ncommonclientnumber, cbranchcode, cclientboid) VALUES (1514, 'HO', 'IN30000110001514');
 INSERT INTO ldbo.famaccts (firmnumber, oowncode, fibsacct, brcode) VALUES ('1', 'FAM15', 'JOSHI FAMILY', 'HO');
 INSERT INTO zensatro.tblldclcommodityitems (ncommonclientnumber, cexchange, ccommodityitem, cflag) VALUES (1511, 'MCX', 'GOLDM', 'Y');
 -- The sub category and commodity category masters that the code fields' master link lists.
@@ -57,7 +59,7 @@ $$;
 -- The L&D modification: a value field (inoption, the screen's field index) is set in the L&D details of each ticked
 -- client of the firm (icdata1, and icdata2 where the field takes two); a file field (icdata2, the file sent into
 -- folder icdata1) names each client by back-office code and firm, '|'-separated as its sample file, with the new
--- value, and each line's outcome goes to the import results. L&D details change only on an L&D update.
+-- value, and each line's outcome goes to the import results. A value field changes them only on an L&D update.
 CREATE PROCEDURE zensatro.sp_ldglobalmodification(OUT oresult varchar, icfirmnumber varchar, icclientlist varchar,
     inoption numeric, icoptiondesc varchar, icdata1 varchar, icdata2 varchar, icdata3 varchar, icdata4 varchar,
     icdata5 varchar, icupdatetype varchar)
@@ -97,12 +99,12 @@ BEGIN
     oresult := '99' || lncount || ' Record(s) Modified Successfully';
     RETURN;
   END IF;
-  IF lccol IS NULL THEN
-    oresult := '01' || icoptiondesc || ' is not modified by this database';
-    RETURN;
-  END IF;
   IF icupdatetype <> 'LD' THEN
     oresult := '99L&D details unchanged (' || icupdatetype || ' update)';
+    RETURN;
+  END IF;
+  IF lccol IS NULL THEN
+    oresult := '01' || icoptiondesc || ' is not modified by this database';
     RETURN;
   END IF;
   FOR n IN SELECT * FROM zensatro.global_modification_clients(icclientlist) LOOP
@@ -119,8 +121,8 @@ BEGIN
 END $$;
 
 -- The CDSL and NSDL modifications: a value field is set in the depository details of each ticked client that has
--- them (the CDSL BSDA flag is the letter its look-up shows, icdata2); a field the depository does not keep changes
--- nothing there, and its file fields give no results of theirs.
+-- them (the CDSL BSDA flag is the letter its look-up shows, icdata2); a file field, which the screen sends them as well,
+-- changes nothing there and gives no results of theirs.
 CREATE SCHEMA IF NOT EXISTS pk_cdslmodifytransmit;
 GRANT USAGE ON SCHEMA pk_cdslmodifytransmit TO dba;
 CREATE PROCEDURE pk_cdslmodifytransmit.sp_globalmodification(OUT oresult varchar, icfirmnumber varchar, icclientlist varchar,
@@ -135,9 +137,14 @@ DECLARE
   k integer;
   lncount integer := 0;
 BEGIN
-  IF lccol IS NULL THEN
+  IF inoption IN (7, 13, 17, 18, 36, 37, 38, 43, 48, 49, 51, 52, 53, 54, 5, 55, 56, 59, 60, 61, 62, 63, 65, 66, 67, 68, 69, 70,
+                  71, 72, 73, 74, 75, 76, 77) THEN
     DELETE FROM zensatro.tbltemprgrimpdata;
     oresult := '99CDSL details unchanged';
+    RETURN;
+  END IF;
+  IF lccol IS NULL THEN
+    oresult := '01' || icoptiondesc || ' is not modified by this database';
     RETURN;
   END IF;
   FOR n IN SELECT * FROM zensatro.global_modification_clients(icclientlist) LOOP
@@ -161,9 +168,13 @@ DECLARE
   k integer;
   lncount integer := 0;
 BEGIN
-  IF lccol IS NULL THEN
+  IF inoption IN (13, 51, 52) THEN
     DELETE FROM zensatro.tbltemprgrimpdata;
     oresult := '99NSDL details unchanged';
+    RETURN;
+  END IF;
+  IF lccol IS NULL THEN
+    oresult := '01' || icoptiondesc || ' is not modified by this database';
     RETURN;
   END IF;
   FOR n IN SELECT * FROM zensatro.global_modification_clients(icclientlist) LOOP

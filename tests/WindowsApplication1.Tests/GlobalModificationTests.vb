@@ -278,4 +278,24 @@ Public Class GlobalModificationTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+    ''' <summary>NSDL: a text field (Group Code) is saved in the ticked NSDL client's NSDL details, the L&amp;D details left as they are.</summary>
+    <Fact>
+    Public Sub TextFieldIsSavedForTheTickedNsdlClient()
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
+        Try
+            Choose(screen, "cboOption", "NSDL")
+            Press(screen, "cmdRefresh")
+            Tick(screen, "NSDL BOID", "IN30000110001514")
+            Choose(screen, "leFieldList", 45D)
+            Choose(screen, "ctrlTextEdit1", "GRP9")
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                Assert.Equal({"Do You Want To Save", "L&D details unchanged (NSDL update)", "1 NSDL Record(s) Modified Successfully"}, Press(screen, "cmdsave"))
+            End Using
+            Assert.Equal("GRP9", OtherMastersTests.Rows("select cgroupcode from tblnsdlcldetails where ncommonclientnumber = 1514").Rows(0)(0))
+        Finally
+            ReportsTests.Execute("update tblnsdlcldetails set cgroupcode = null where ncommonclientnumber = 1514")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
