@@ -4,9 +4,9 @@
 
 -- Look-ups of the CDSL billing frequency and CAS mode fields, the L&D sub groups and the CDSL and NSDL groups (F2).
 CREATE TABLE IF NOT EXISTS dpcdsl.tblbillingfrequencylookup (nbillingfrequency numeric, cbillingdescription varchar(100));
-INSERT INTO dpcdsl.tblbillingfrequencylookup VALUES (1, 'Monthly'), (2, 'Quarterly'), (3, 'Yearly');
+INSERT INTO dpcdsl.tblbillingfrequencylookup (nbillingfrequency, cbillingdescription) VALUES (1, 'Monthly'), (2, 'Quarterly'), (3, 'Yearly');
 CREATE TABLE IF NOT EXISTS dpcdsl.tblcustcasmodelookup (ccasmode varchar(10), ccasdesc varchar(100));
-INSERT INTO dpcdsl.tblcustcasmodelookup VALUES ('1', 'Physical CAS'), ('2', 'Electronic CAS');
+INSERT INTO dpcdsl.tblcustcasmodelookup (ccasmode, ccasdesc) VALUES ('1', 'Physical CAS'), ('2', 'Electronic CAS');
 CREATE TABLE IF NOT EXISTS ldbo.subfamaccts (firmnumber varchar(10), oowncode varchar(20), fibsacct varchar(100), brcode varchar(20));
 CREATE TABLE IF NOT EXISTS dpnsdl.tblgroupmaster (cgroupcode varchar(20), cgroupname varchar(100));
 GRANT SELECT ON dpcdsl.tblbillingfrequencylookup, dpcdsl.tblcustcasmodelookup, ldbo.subfamaccts, dpnsdl.tblgroupmaster TO dba;
@@ -44,10 +44,10 @@ INSERT INTO zensatro.tblnsdlcldetails (ncommonclientnumber, cbranchcode, cclient
 INSERT INTO ldbo.famaccts (firmnumber, oowncode, fibsacct, brcode) VALUES ('1', 'FAM15', 'JOSHI FAMILY', 'HO');
 INSERT INTO zensatro.tblldclcommodityitems (ncommonclientnumber, cexchange, ccommodityitem, cflag) VALUES (1511, 'MCX', 'GOLDM', 'Y');
 -- The sub category and commodity category masters that the code fields' master link lists.
-CREATE TABLE zensatro.tbllduccsubcategory (csubcatcode varchar(10), csubcatdesc varchar(100));
-INSERT INTO zensatro.tbllduccsubcategory VALUES ('SC1', 'Individual Resident');
-CREATE TABLE zensatro.tblldcommcategory (ccategorycode varchar(10), ccategorydesc varchar(100));
-INSERT INTO zensatro.tblldcommcategory VALUES ('HE', 'Hedger');
+CREATE TABLE IF NOT EXISTS zensatro.tbllduccsubcategory (csubcatcode varchar(10), csubcatdesc varchar(100));
+INSERT INTO zensatro.tbllduccsubcategory (csubcatcode, csubcatdesc) VALUES ('SC1', 'Individual Resident');
+CREATE TABLE IF NOT EXISTS zensatro.tblldcommcategory (ccategorycode varchar(10), ccategorydesc varchar(100));
+INSERT INTO zensatro.tblldcommcategory (ccategorycode, ccategorydesc) VALUES ('HE', 'Hedger');
 
 -- The common numbers of the clients the screen ticked: its list file, sent into the import folder (utl_file_dir).
 CREATE FUNCTION zensatro.global_modification_clients(icclientlist varchar) RETURNS SETOF numeric
