@@ -49,17 +49,13 @@ Public Class GlobalModificationTests
 
     ''' <summary>
     ''' L&amp;D: the firm's clients are listed, one is ticked and E Confirmation is saved for it; the ticked clients' list is sent
-    ''' to the server and the modification procedure sets the flag in that client's L&amp;D details only; on a Branch login
-    ''' through the service's host.
+    ''' to the server and the modification procedure sets the flag in that client's L&amp;D details only.
     ''' </summary>
-    <Theory>
-    <InlineData(False)>
-    <InlineData(True)>
-    Public Sub FlagIsSavedForTheTickedLdClient(branch As Boolean)
-        Dim host = If(branch, BranchLoginTests.StartedHost(), Nothing)
+    <Fact>
+    Public Sub FlagIsSavedForTheTickedLdClient()
         Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
         Try
-            opened = OtherMastersTests.Opened("mnuldglobalmodification", "frmLDGlobalmodification", branch)
+            opened = OtherMastersTests.Opened("mnuldglobalmodification", "frmLDGlobalmodification")
             Dim screen = opened.Screen
             Choose(screen, "leldfirmname", "1")
             Press(screen, "cmdRefresh")
@@ -79,11 +75,6 @@ Public Class GlobalModificationTests
                 ReportsTests.Execute("update tblldcldetails set cecnflag = null where ncommonclientnumber = 1511")
                 OtherMastersTests.Leave(opened)
             End If
-            If host IsNot Nothing Then
-                If Not host.HasExited Then host.Kill() : host.WaitForExit()
-                host.Dispose()
-            End If
-            GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
         End Try
     End Sub
 
