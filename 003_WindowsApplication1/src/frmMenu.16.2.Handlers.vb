@@ -6,12 +6,6 @@ Partial Public Class frmMenu
 
     End Sub
 
-    Private Sub mnuEmailReport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEmailReport.ItemClick
-        FrmEmail_Entry.MdiParent = Me
-        FrmEmail_Entry.Show()
-        mnuEmailReport.Enabled = False
-    End Sub
-
     End Sub
 
     Private Sub mnuMailMergeMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuMailMergeMaster.ItemClick

@@ -247,6 +247,12 @@ Partial Public Class frmMenu
         mnuReVerifyReTransmit.Enabled = False
     End Sub
 
+    Private Sub mnuEmailReport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEmailReport.ItemClick
+        FrmEmail_Entry.MdiParent = Me
+        FrmEmail_Entry.Show()
+        mnuEmailReport.Enabled = False
+    End Sub
+
     Private Sub mnuUploadDocuments_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUploadDocuments.ItemClick
         ' frmUploadDocuments is shared with the modification-document item. The option and the
         ' caption are both reassigned on every launch, so the title matches the item used last.
