@@ -98,4 +98,11 @@ Public Class WaitForm
     Public Sub SetCaption(ByVal pCaption As String)
         Caption = pCaption
     End Sub
+
+    ''' <summary>The e-mail report's form: Instance.IsBusy = True shows the window, = False closes it.</summary>
+    Public WriteOnly Property IsBusy As Boolean
+        Set(ByVal value As Boolean)
+            Instance() = value
+        End Set
+    End Property
 End Class
