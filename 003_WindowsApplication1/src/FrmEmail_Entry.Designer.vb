@@ -12,7 +12,6 @@ Partial Class FrmEmail_Entry
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -229,16 +228,4 @@ Partial Class FrmEmail_Entry
 
     End Sub
 
-    Friend WithEvents grConEmailRecord As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grvwEmailRecords As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents dteditEndOpening As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents chkEditEntireDt As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents dteditStartOpening As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents cmdExcel As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents cmdRefresh As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents cmdExit As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents lectype As DevExpress.XtraEditors.LookUpEdit
 End Class

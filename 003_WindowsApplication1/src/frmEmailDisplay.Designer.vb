@@ -12,7 +12,6 @@ Partial Class frmEmailDisplay
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -88,8 +87,4 @@ Partial Class frmEmailDisplay
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents grpMain As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents grConMain As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grVwMain As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents BtnExit As DevExpress.XtraEditors.SimpleButton
 End Class
