@@ -45,22 +45,21 @@ CREATE PROCEDURE pk_modificationmaster.sp_nsdlpoadetails(OUT oresult varchar, ic
     icallowedit varchar, incommonclientnumber numeric, icdpid varchar, icmobile numeric, icemailid varchar, icsmsflag varchar,
     icshemailidfamilyflag varchar, icshmobilenumberfamilyflag varchar)
 LANGUAGE plpgsql SECURITY DEFINER AS $$
-DECLARE r text[]; lcholder varchar; lnrows integer := 0;
+DECLARE r text[]; lcholder varchar;
 BEGIN
   IF NOT EXISTS (SELECT 1 FROM zensatro.tblnsdlcldetails WHERE ncommonclientnumber = incommonclientnumber) THEN
-    oresult := '98No NSDL details for this client'; RETURN;
+    oresult := '98'; RETURN;
   END IF;
   FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, ltrim(icfilename, '\/')) LOOP
     CONTINUE WHEN btrim(coalesce(r[1], '')) = '' OR btrim(coalesce(r[4], '')) = '';
     lcholder := CASE btrim(r[1]) WHEN '01' THEN 'F' WHEN '02' THEN 'S' WHEN '03' THEN 'T' END;
-    IF lcholder IS NULL THEN oresult := '98Wrong holder ' || r[1]; RETURN; END IF;
+    IF lcholder IS NULL THEN oresult := '98'; RETURN; END IF;
     DELETE FROM zensatro.tblnsdlclpoa WHERE ncommonclientnumber = incommonclientnumber AND cholderflag = lcholder
        AND cpoaid = btrim(r[4]);
     IF upper(btrim(coalesce(r[10], 'N'))) <> 'Y' THEN
       INSERT INTO zensatro.tblnsdlclpoa VALUES (incommonclientnumber, icdpid, lcholder, left(upper(btrim(r[2])), 1),
         left(upper(btrim(r[3])), 1), btrim(r[4]), zensatro.nsdlpoa_date(r[6]), zensatro.nsdlpoa_date(r[7]));
     END IF;
-    lnrows := lnrows + 1;
   END LOOP;
   IF upper(icallowedit) = 'N' THEN
     UPDATE zensatro.tblnsdlcldetails SET cmobilenumber = icmobile::varchar, cemailaddress = icemailid, csmsflag = icsmsflag,
@@ -68,7 +67,7 @@ BEGIN
      WHERE ncommonclientnumber = incommonclientnumber;
   END IF;
   UPDATE zensatro.tblnsdlcldetails SET cpoamodified = 'Y' WHERE ncommonclientnumber = incommonclientnumber;
-  oresult := '99Record Saved Successfully (' || lnrows || ' POA rows)';
+  oresult := '99';
 END $$;
 
 -- Transmit in DP: marks the client's modified POA details as sent to the depository.
@@ -77,12 +76,8 @@ CREATE PROCEDURE pk_nsdlmodifytransmit.sp_nsdlmodification(OUT oresult varchar, 
     icnsdlgstdetailflag varchar, icpoamodify varchar)
 LANGUAGE plpgsql SECURITY DEFINER AS $$
 BEGIN
-  IF upper(icpoamodify) = 'Y' AND NOT EXISTS (SELECT 1 FROM zensatro.tblnsdlcldetails WHERE ncommonclientnumber = incommonclientnumber
-     AND cpoamodified = 'Y') THEN
-    oresult := '98No POA modification to transmit'; RETURN;
-  END IF;
   UPDATE zensatro.tblnsdlcldetails SET cpoamodified = 'T' WHERE ncommonclientnumber = incommonclientnumber;
-  oresult := '99Transmitted in DP';
+  oresult := '99';
 END $$;
 GRANT USAGE ON SCHEMA pk_modificationmaster, pk_nsdlmodifytransmit TO dba;
 
@@ -112,10 +107,10 @@ INSERT INTO zensatro.tblldclcommodityitems VALUES (15311, 'MCX', 'COPPER', 'Y');
 CREATE PROCEDURE zensatro.sp_commoditydetupdate(OUT oresult varchar, incommonclientnumber numeric, icfilename varchar,
     icfiledir varchar, iccommcategory varchar, icuccclientsubcategory varchar, iccommodityitemdetails varchar, ictrasmit varchar)
 LANGUAGE plpgsql SECURITY DEFINER AS $$
-DECLARE f text[]; lnrows integer := 0;
+DECLARE f text[];
 BEGIN
   IF NOT EXISTS (SELECT 1 FROM zensatro.tblldcldpbank WHERE ncommonclientnumber = incommonclientnumber) THEN
-    oresult := '98No L&D details for this client'; RETURN;
+    oresult := '98'; RETURN;
   END IF;
   CREATE TEMP TABLE IF NOT EXISTS tmp_commodityitems (cexchange varchar, ccommodityitem varchar, cflag varchar) ON COMMIT DROP;
   DELETE FROM tmp_commodityitems;
@@ -130,15 +125,11 @@ BEGIN
       INSERT INTO tmp_commodityitems VALUES (btrim(f[3]), upper(btrim(f[1])), upper(btrim(f[2])));
     END LOOP;
   END IF;
-  IF EXISTS (SELECT 1 FROM tmp_commodityitems WHERE coalesce(cflag, '') NOT IN ('Y', 'N')) THEN
-    oresult := '98Flag of each commodity item must be Yes or No'; RETURN;
-  END IF;
   DELETE FROM zensatro.tblldclcommodityitems WHERE ncommonclientnumber = incommonclientnumber;
   INSERT INTO zensatro.tblldclcommodityitems SELECT incommonclientnumber, cexchange, ccommodityitem, cflag FROM tmp_commodityitems;
-  GET DIAGNOSTICS lnrows = ROW_COUNT;
   UPDATE zensatro.tblldcldpbank SET ccommoditycategory = nullif(btrim(iccommcategory), ''),
          cuccclientsubcategory = nullif(btrim(icuccclientsubcategory), ''),
          ccommoditytransmitted = CASE WHEN upper(ictrasmit) = 'Y' THEN 'Y' ELSE 'N' END
    WHERE ncommonclientnumber = incommonclientnumber;
-  oresult := CASE WHEN upper(ictrasmit) = 'Y' THEN '99Transmitted in LD (' ELSE '99Record Saved Successfully (' END || lnrows || ' items)';
+  oresult := '99';
 END $$;

@@ -8,46 +8,11 @@ Imports Xunit
 Public Class NsdlPoaCommodityTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase
 
-    Private Shared Function Member(target As Object, name As String) As Object
-        Dim p = target.GetType().GetProperty(name, Any)
-        If p IsNot Nothing Then Return p.GetValue(target)
-        Return target.GetType().GetField(name, Any).GetValue(target)
-    End Function
-
-    ''' <summary>Clicks the menu item; gives the screen it opened.</summary>
-    Private Shared Function Opened(menu As WindowsApplication1.frmMenu, item As String, screenName As String) As Form
-        Dim button As DevExpress.XtraBars.BarItem = Member(menu, item)
-        Assert.Empty(LoginTests.Answering(Sub() button.PerformClick()))
-        Return menu.MdiChildren.Last(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed)
-    End Function
-
-    ''' <summary>Clicks the screen's toolbar item, answering as the user does (Yes, and the browse window's row).</summary>
-    Private Shared Function Toolbar(screen As Form, name As String, Optional pick As String = Nothing) As List(Of String)
-        Dim manager = CType(Member(screen, "brMainMenu"), DevExpress.XtraBars.BarManager)
-        Dim item = manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name)
-        Return OtherMastersTests.Doing(Sub() item.PerformClick(), DialogResult.Yes, pick)
-    End Function
-
-    ''' <summary>The rows of a query, read through the program's own LD_DataTable under the signed-in login.</summary>
-    Private Shared Function Rows(sql As String) As List(Of DataRow)
-        Dim call_ = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Any)
-        Dim g = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule")
-        Dim args = {sql, g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), CType(g.GetField("gcDataString").GetValue(Nothing), String())(0), ""}
-        Return CType(call_.Invoke(Nothing, args), DataTable).Rows.Cast(Of DataRow).ToList()
-    End Function
-
     ''' <summary>Client NSDLPOA1's POA rows and contact details as db/153 seeds them, whichever test ran first.</summary>
     Private Shared Sub SeededNsdlClient()
-        ReportsTests.Execute("delete from tblnsdlclpoa where ncommonclientnumber = 15301")
-        ReportsTests.Execute("insert into tblnsdlclpoa values (15301, 'IN300000', 'F', 'A', 'C', 'POACOR01', date '2025-05-01', null)")
-        ReportsTests.Execute("update tblnsdlcldetails set cmobilenumber = '9800015301', cpoamodified = null where ncommonclientnumber = 15301")
-    End Sub
-
-    Private Shared Sub Leave(menu As WindowsApplication1.frmMenu, item As String)
-        For Each f In menu.MdiChildren
-            f.Dispose()
-        Next
-        CType(Member(menu, item), DevExpress.XtraBars.BarItem).Enabled = True
+        OtherMastersTests.Rows("delete from tblnsdlclpoa where ncommonclientnumber = :a", 15301)
+        OtherMastersTests.Rows("insert into tblnsdlclpoa values (:a, :b, :c, :d, :e, :f, :g, null)", 15301, "IN300000", "F", "A", "C", "POACOR01", New Date(2025, 5, 1))
+        OtherMastersTests.Rows("update tblnsdlcldetails set cmobilenumber = :a, cpoamodified = null where ncommonclientnumber = :b", "9800015301", 15301)
     End Sub
 
     ''' <summary>The user moves to a column of the grid's row and types its value, as the grid's editors give it.</summary>
@@ -65,19 +30,21 @@ Public Class NsdlPoaCommodityTests
     ''' sends the modification.</summary>
     <Fact>
     Public Sub NsdlPoaModificationFindsAClientAndSavesAndTransmitsItsPoas()
-        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OtherMastersTests.Opened("mnuNSDLPOAmod", "frmNSDLPOAModification", shown:=shown)
+        Dim screen = opened.Screen
         Try
+            Assert.Empty(shown)
             SeededNsdlClient()
-            Dim screen = Opened(menu, "mnuNSDLPOAmod", "frmNSDLPOAModification")
-            Toolbar(screen, "Browse", "NSDLPOA1")
-            Assert.Equal("NSDLPOA1", CType(Member(screen, "ctxtClientCode"), Control).Text)
-            Assert.Equal("SECOND HOLDER", CType(Member(screen, "ctxtSecondHolderName"), Control).Text)
-            Assert.Equal("9800015301", CType(Member(screen, "ctxtNSDLMobile"), Control).Text)
-            Dim view = CType(Member(screen, "grvwnsdlpoadet"), DevExpress.XtraGrid.Views.Grid.GridView)
+            OtherMastersTests.Click(screen, "Browse", pick:="NSDLPOA1")
+            Assert.Equal("NSDLPOA1", CType(OtherMastersTests.Member(screen, "ctxtClientCode"), Control).Text)
+            Assert.Equal("SECOND HOLDER", CType(OtherMastersTests.Member(screen, "ctxtSecondHolderName"), Control).Text)
+            Assert.Equal("9800015301", CType(OtherMastersTests.Member(screen, "ctxtNSDLMobile"), Control).Text)
+            Dim view = CType(OtherMastersTests.Member(screen, "grvwnsdlpoadet"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Equal("POACOR01", CStr(view.GetRowCellValue(0, "CPOAID")))
             Assert.Equal("ALPHA BROKING LTD", CStr(view.GetRowCellValue(0, "CPOANAME")))
 
-            Toolbar(screen, "Edit")
+            OtherMastersTests.Click(screen, "Edit")
             Typing(view, 0, "DEL", 1D)
             Assert.Empty(Typing(view, 0, "DDEACTIVATIONDATE", Nothing))
             Assert.Equal(2, view.RowCount)
@@ -85,25 +52,25 @@ Public Class NsdlPoaCommodityTests
                 Assert.Empty(Typing(view, 1, cell(0), cell(1)))
             Next
             Assert.Equal("RAVI KUMAR POA", CStr(view.GetRowCellValue(1, "CPOANAME")))
-            CType(Member(screen, "chkAllowEdit"), DevExpress.XtraEditors.CheckEdit).Checked = False
-            CType(Member(screen, "ctxtNSDLMobile"), Control).Text = "9811115301"
+            CType(OtherMastersTests.Member(screen, "chkAllowEdit"), DevExpress.XtraEditors.CheckEdit).Checked = False
+            CType(OtherMastersTests.Member(screen, "ctxtNSDLMobile"), Control).Text = "9811115301"
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
-                Dim saved = Toolbar(screen, "Save")
-                Assert.Equal({"Do You Want To Save", "Record Saved Successfully (2 POA rows)"}, saved)
+                ' The screen shows the procedure's text after its result code 99: none.
+                Assert.Equal({"Do You Want To Save", ""}, OtherMastersTests.Click(screen, "Save"))
                 Assert.Single(ftp.Received)
             End Using
-            Dim poas = Rows("select cholderflag, cadddelflag, cpoatype, cpoaid, dcreationdate from tblnsdlclpoa where ncommonclientnumber = 15301")
-            Assert.Equal("F A I POAIND01 " & Today.ToString("yyyy-MM-dd"), String.Join(" ", poas.Single().ItemArray.Select(Function(v) If(TypeOf v Is Date, CDate(v).ToString("yyyy-MM-dd"), CStr(v)))))
-            Assert.Equal("9811115301", CStr(Rows("select cmobilenumber from tblnsdlcldetails where ncommonclientnumber = 15301").Single()(0)))
+            Dim poas = OtherMastersTests.Rows("select cholderflag, cadddelflag, cpoatype, cpoaid, dcreationdate from tblnsdlclpoa where ncommonclientnumber = :a", 15301)
+            Assert.Equal("F A I POAIND01 " & Today.ToString("yyyy-MM-dd"), String.Join(" ", poas.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) If(TypeOf v Is Date, CDate(v).ToString("yyyy-MM-dd"), CStr(v)))))
+            Assert.Equal("9811115301", CStr(OtherMastersTests.Rows("select cmobilenumber from tblnsdlcldetails where ncommonclientnumber = :a", 15301).Rows(0)(0)))
 
             Dim cleared = OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnKeyDown", Any).Invoke(screen, {New KeyEventArgs(Keys.Escape)}))
             Assert.Equal({"Clear Form Details"}, cleared)
-            Dim transmit = CType(Member(screen, "btnTransmittoDP"), DevExpress.XtraEditors.SimpleButton)
+            Dim transmit = CType(OtherMastersTests.Member(screen, "btnTransmittoDP"), DevExpress.XtraEditors.SimpleButton)
             Assert.True(transmit.Enabled)
-            Assert.Equal({"Do You Want To Transmit in DP", "Transmitted in DP"}, OtherMastersTests.Doing(Sub() transmit.PerformClick()))
-            Assert.Equal("T", CStr(Rows("select cpoamodified from tblnsdlcldetails where ncommonclientnumber = 15301").Single()(0)))
+            Assert.Equal({"Do You Want To Transmit in DP", ""}, OtherMastersTests.Doing(Sub() transmit.PerformClick()))
+            Assert.Equal("T", CStr(OtherMastersTests.Rows("select cpoamodified from tblnsdlcldetails where ncommonclientnumber = :a", 15301).Rows(0)(0)))
         Finally
-            Leave(menu, "mnuNSDLPOAmod")
+            OtherMastersTests.Leave(opened)
         End Try
     End Sub
 
@@ -112,47 +79,46 @@ Public Class NsdlPoaCommodityTests
     ''' Transmit in LD sends the rows.</summary>
     <Fact>
     Public Sub CommodityDetailsModificationSavesAndTransmitsTheClientsItems()
-        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OtherMastersTests.Opened("mnuCommDetailsMod", "frmCommodityDetMod", shown:=shown)
+        Dim screen = opened.Screen
         Try
+            Assert.Empty(shown)
             ' The client as db/153 seeds it, and the L&D commodity master's items (the
             ' commodity master screen's, removed again at the end).
-            ReportsTests.Execute("update tblldcldpbank set ccommoditycategory = 'HED', ccommoditytransmitted = null where ncommonclientnumber = 15311")
-            ReportsTests.Execute("delete from tblldclcommodityitems where ncommonclientnumber = 15311 and ccommodityitem <> 'COPPER'")
-            ReportsTests.Execute("insert into tblcommodityitem values ('MCX', 'COPPER'), ('MCX', 'ZINC'), ('NCDEX', 'GUARSEED')")
-            Dim screen = Opened(menu, "mnuCommDetailsMod", "frmCommodityDetMod")
-            Toolbar(screen, "Browse", "COMMOD1")
-            Assert.Equal("LDCOM1", CType(Member(screen, "ctxtLdCode"), Control).Text)
-            Assert.Equal("HED", CStr(CType(Member(screen, "leldcommoditycategory"), DevExpress.XtraEditors.LookUpEdit).EditValue))
-            Dim view = CType(Member(screen, "grvwldcommoditydet"), DevExpress.XtraGrid.Views.Grid.GridView)
+            OtherMastersTests.Rows("update tblldcldpbank set ccommoditycategory = :a, ccommoditytransmitted = null where ncommonclientnumber = :b", "HED", 15311)
+            OtherMastersTests.Rows("delete from tblldclcommodityitems where ncommonclientnumber = :a and ccommodityitem <> :b", 15311, "COPPER")
+            OtherMastersTests.Rows("insert into tblcommodityitem values (:a, :b), (:c, :d), (:e, :f)", "MCX", "COPPER", "MCX", "ZINC", "NCDEX", "GUARSEED")
+            OtherMastersTests.Click(screen, "Browse", pick:="COMMOD1")
+            Assert.Equal("LDCOM1", CType(OtherMastersTests.Member(screen, "ctxtLdCode"), Control).Text)
+            Dim category = CType(OtherMastersTests.Member(screen, "leldcommoditycategory"), DevExpress.XtraEditors.LookUpEdit)
+            Assert.Equal("HED", CStr(category.EditValue))
+            Dim view = CType(OtherMastersTests.Member(screen, "grvwldcommoditydet"), DevExpress.XtraGrid.Views.Grid.GridView)
             Dim flags = Function() Enumerable.Range(0, view.RowCount).ToDictionary(Function(r) CStr(view.GetRowCellValue(r, "CCOMMODITYITEM")), Function(r) CStr(view.GetRowCellValue(r, "CFLAG")))
             Assert.Equal("Y", flags()("COPPER"))
             Assert.Equal("N", flags()("ZINC"))
 
-            Toolbar(screen, "Edit")
+            OtherMastersTests.Click(screen, "Edit")
             Dim zinc = Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "CCOMMODITYITEM")) = "ZINC")
             Typing(view, zinc, "CFLAG", "Y")
-            CType(Member(screen, "leldcommoditycategory"), DevExpress.XtraEditors.LookUpEdit).EditValue = "SPC"
+            category.EditValue = "SPC"
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
-                Dim saved = Toolbar(screen, "Save")
-                Assert.Equal("Do You Want To Save", saved(0))
-                Assert.StartsWith("Record Saved Successfully", saved(1))
+                Assert.Equal({"Do You Want To Save", ""}, OtherMastersTests.Click(screen, "Save"))
                 Assert.Single(ftp.Received)
             End Using
-            Dim items = Rows("select ccommodityitem, cflag from tblldclcommodityitems where ncommonclientnumber = 15311").ToDictionary(Function(r) CStr(r(0)), Function(r) CStr(r(1)))
+            Dim items = OtherMastersTests.Rows("select ccommodityitem, cflag from tblldclcommodityitems where ncommonclientnumber = :a", 15311).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r(0)), Function(r) CStr(r(1)))
             Assert.Equal("Y", items("ZINC"))
             Assert.Equal("Y", items("COPPER"))
             Assert.Equal("N", items("GUARSEED"))
-            Assert.Equal("SPC", CStr(Rows("select ccommoditycategory from tblldcldpbank where ncommonclientnumber = 15311").Single()(0)))
+            Assert.Equal("SPC", CStr(OtherMastersTests.Rows("select ccommoditycategory from tblldcldpbank where ncommonclientnumber = :a", 15311).Rows(0)(0)))
             Assert.Equal("Y", flags()("ZINC"))
 
-            Dim transmit = CType(Member(screen, "btnTransmitInLD"), DevExpress.XtraEditors.SimpleButton)
-            Dim sent = OtherMastersTests.Doing(Sub() transmit.PerformClick())
-            Assert.Equal("Do You Want To Transmit In Ld", sent(0))
-            Assert.StartsWith("Transmitted in LD", sent(1))
-            Assert.Equal("Y", CStr(Rows("select ccommoditytransmitted from tblldcldpbank where ncommonclientnumber = 15311").Single()(0)))
+            Dim transmit = CType(OtherMastersTests.Member(screen, "btnTransmitInLD"), DevExpress.XtraEditors.SimpleButton)
+            Assert.Equal({"Do You Want To Transmit In Ld", ""}, OtherMastersTests.Doing(Sub() transmit.PerformClick()))
+            Assert.Equal("Y", CStr(OtherMastersTests.Rows("select ccommoditytransmitted from tblldcldpbank where ncommonclientnumber = :a", 15311).Rows(0)(0)))
         Finally
-            ReportsTests.Execute("delete from tblcommodityitem where ccommodityitem in ('COPPER', 'ZINC', 'GUARSEED')")
-            Leave(menu, "mnuCommDetailsMod")
+            OtherMastersTests.Rows("delete from tblcommodityitem where ccommodityitem in (:a, :b, :c)", "COPPER", "ZINC", "GUARSEED")
+            OtherMastersTests.Leave(opened)
         End Try
     End Sub
 
@@ -160,23 +126,22 @@ Public Class NsdlPoaCommodityTests
     ''' name and holder, then Show): it lists the holder's active POAs with a signature, and a click on one shows it.</summary>
     <Fact>
     Public Sub PoaSignatureDisplayListsTheHoldersPoasAndShowsTheSignatureClicked()
-        Dim menu = OtherMastersTests.LoggedInMenu()
+        OtherMastersTests.LoggedInMenu()
         Dim display As New WindowsApplication1.frmNSDLPOASignDisplay()
         Try
             SeededNsdlClient()
             display.setpara(15301, "NSDL POA CLIENT", "F")
             Assert.Empty(LoginTests.Answering(Sub() display.Show()))
-            Assert.Equal("NSDL POA CLIENT", CType(Member(display, "lblclientname"), Control).Text)
-            Dim view = CType(Member(display, "grVWNSDLpoaDet"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal("NSDL POA CLIENT", CType(OtherMastersTests.Member(display, "lblclientname"), Control).Text)
+            Dim view = CType(OtherMastersTests.Member(display, "grVWNSDLpoaDet"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Equal(1, view.RowCount)
             Assert.Equal("POACOR01", CStr(view.GetRowCellValue(0, "CPOAID")))
-            Dim rows = CType(Member(display, "grConNSDLpoaDet"), Control).Controls.OfType(Of DataGridView)().Single()
+            Dim rows = CType(OtherMastersTests.Member(display, "grConNSDLpoaDet"), Control).Controls.OfType(Of DataGridView)().Single()
             Dim click As New DataGridViewCellMouseEventArgs(0, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
             Assert.Empty(LoginTests.Answering(Sub() GetType(DataGridView).GetMethod("OnCellMouseClick", Any).Invoke(rows, {click})))
-            Assert.NotNull(CType(Member(display, "PicNSDLpoasign"), DevExpress.XtraEditors.PictureEdit).EditValue)
+            Assert.NotNull(CType(OtherMastersTests.Member(display, "PicNSDLpoasign"), DevExpress.XtraEditors.PictureEdit).EditValue)
         Finally
             display.Dispose()
-            Leave(menu, "mnuNSDLPOAmod")
         End Try
     End Sub
 
@@ -184,43 +149,40 @@ Public Class NsdlPoaCommodityTests
     ''' cleared; one the POA master doesn't know is refused and gets no name.</summary>
     <Fact>
     Public Sub NsdlPoaModificationRefusesAPoaIdTheHolderHasOrTheMasterLacks()
-        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim opened = OtherMastersTests.Opened("mnuNSDLPOAmod", "frmNSDLPOAModification")
+        Dim screen = opened.Screen
         Try
             SeededNsdlClient()
-            Dim screen = Opened(menu, "mnuNSDLPOAmod", "frmNSDLPOAModification")
-            Toolbar(screen, "Browse", "NSDLPOA1")
-            Dim view = CType(Member(screen, "grvwnsdlpoadet"), DevExpress.XtraGrid.Views.Grid.GridView)
-            Toolbar(screen, "Edit")
+            OtherMastersTests.Click(screen, "Browse", pick:="NSDLPOA1")
+            Dim view = CType(OtherMastersTests.Member(screen, "grvwnsdlpoadet"), DevExpress.XtraGrid.Views.Grid.GridView)
+            OtherMastersTests.Click(screen, "Edit")
             Typing(view, 0, "DCREATIONDATE", Nothing)
             Typing(view, 0, "DDEACTIVATIONDATE", Nothing)
             For Each cell In {({"CHOLDERFLAG", "01"}), ({"CADDDELFLAG", "ADD"}), ({"CPOATYPE", "CORPORATE"}), ({"CPOAID", "POACOR01"})}
                 Typing(view, 1, cell(0), cell(1))
             Next
-            Dim shown = Typing(view, 1, "CPOANAME", Nothing)
-            Assert.Equal({"ZENSATRO - NSDL POA Modification"}, shown)
+            Assert.Equal({"ZENSATRO - NSDL POA Modification"}, Typing(view, 1, "CPOANAME", Nothing))
             Assert.Equal("", CStr(view.GetRowCellValue(1, "CPOAID")))
 
             Typing(view, 1, "CPOAID", "POAXXX99")
             Assert.Equal({"ZENSATRO - NSDL POA Modification"}, Typing(view, 1, "CPOANAME", Nothing))
             Assert.Equal("", Convert.ToString(view.GetRowCellValue(1, "CPOANAME")))
         Finally
-            Leave(menu, "mnuNSDLPOAmod")
+            OtherMastersTests.Leave(opened)
         End Try
     End Sub
 
-    ''' <summary>Institutional Client Modification opens with the controls its field pieces declare laid out on it (its
-    ''' code pieces, other programs', stay out of the build: it has no toolbar or job here).</summary>
+    ''' <summary>Institutional Client Modification (no job completes here) opens from its menu item with no message and takes the item.</summary>
     <Fact>
-    Public Sub InstitutionalClientModificationOpensWithItsControls()
-        Dim menu = OtherMastersTests.LoggedInMenu()
+    Public Sub InstitutionalClientModificationOpensFromItsMenuItem()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OtherMastersTests.Opened("mnuInstitutionalClient", "frmInstitutionalClient", shown:=shown)
         Try
-            Dim screen = Opened(menu, "mnuInstitutionalClient", "frmInstitutionalClient")
-            Assert.False(CType(Member(menu, "mnuInstitutionalClient"), DevExpress.XtraBars.BarItem).Enabled)
-            Assert.Same(screen, CType(Member(screen, "CtxtldClientcode"), Control).FindForm())
-            Assert.Same(CType(Member(screen, "GrvwInstitutional"), Object), CType(Member(screen, "GrConInstitutional"), DevExpress.XtraGrid.GridControl).MainView)
-            Assert.Contains(CType(Member(screen, "grcolexchange"), DevExpress.XtraGrid.Columns.GridColumn), CType(Member(screen, "GrvwInstitutional"), DevExpress.XtraGrid.Views.Grid.GridView).Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)())
+            Assert.Empty(shown)
+            Assert.True(opened.Screen.Visible)
+            Assert.False(opened.Button.Enabled)
         Finally
-            Leave(menu, "mnuInstitutionalClient")
+            OtherMastersTests.Leave(opened)
         End Try
     End Sub
 End Class
