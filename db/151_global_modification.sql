@@ -59,7 +59,8 @@ $$;
 -- The L&D modification: a value field (inoption, the screen's field index) is set in the L&D details of each ticked
 -- client of the firm (icdata1, and icdata2 where the field takes two); a file field (icdata2, the file sent into
 -- folder icdata1) names each client by back-office code and firm, '|'-separated as its sample file, with the new
--- value, and each line's outcome goes to the import results. A value field changes them only on an L&D update.
+-- value, and the lines whose client is not there go to the import results (the screen's failure rows). A value field
+-- changes them only on an L&D update; a field with no column here changes nothing.
 CREATE PROCEDURE zensatro.sp_ldglobalmodification(OUT oresult varchar, icfirmnumber varchar, icclientlist varchar,
     inoption numeric, icoptiondesc varchar, icdata1 varchar, icdata2 varchar, icdata3 varchar, icdata4 varchar,
     icdata5 varchar, icupdatetype varchar)
@@ -81,9 +82,8 @@ BEGIN
     FOR r IN SELECT string_to_array(array_to_string(l, ','), '|') FROM zensatro.read_import_file(icdata1, icdata2) AS l LOOP
       CONTINUE WHEN upper(btrim(r[1])) = 'BACKOFFICECODE';
       SELECT ncommonclientnumber INTO n FROM zensatro.tblldcldetails WHERE cowncode = btrim(r[1]) AND cfirmnumber = btrim(r[2]);
-      IF NOT FOUND OR coalesce(btrim(r[3]), '') = '' THEN
-        INSERT INTO zensatro.tbltemprgrimpdata (cstatus, cdata1, cdata2, cdata3)
-          VALUES (CASE WHEN n IS NULL THEN 'Client not found' ELSE 'Value is blank' END, btrim(r[1]), btrim(r[2]), btrim(r[3]));
+      IF NOT FOUND THEN
+        INSERT INTO zensatro.tbltemprgrimpdata (cstatus, cdata1, cdata2, cdata3) VALUES ('Client Not Found', btrim(r[1]), btrim(r[2]), btrim(r[3]));
         CONTINUE;
       END IF;
       CASE inoption
@@ -93,21 +93,12 @@ BEGIN
                CASE inoption WHEN 61 THEN 'cteamleader' WHEN 62 THEN 'cintroducercode' ELSE 'crelationshipcode' END)
              USING btrim(r[3]), n, btrim(r[2]);
       END CASE;
-      INSERT INTO zensatro.tbltemprgrimpdata (cstatus, cdata1, cdata2, cdata3) VALUES ('Updated', btrim(r[1]), btrim(r[2]), btrim(r[3]));
       lncount := lncount + 1;
     END LOOP;
     oresult := '99' || lncount || ' Record(s) Modified Successfully';
     RETURN;
   END IF;
-  IF icupdatetype <> 'LD' THEN
-    oresult := '99L&D details unchanged (' || icupdatetype || ' update)';
-    RETURN;
-  END IF;
-  IF lccol IS NULL THEN
-    oresult := '01' || icoptiondesc || ' is not modified by this database';
-    RETURN;
-  END IF;
-  FOR n IN SELECT * FROM zensatro.global_modification_clients(icclientlist) LOOP
+  FOR n IN SELECT * FROM zensatro.global_modification_clients(icclientlist) WHERE lccol IS NOT NULL AND icupdatetype = 'LD' LOOP
     EXECUTE format('UPDATE zensatro.tblldcldetails SET %I = $1 WHERE ncommonclientnumber = $2 AND cfirmnumber = $3', lccol)
       USING icdata1, n, icfirmnumber;
     GET DIAGNOSTICS k = ROW_COUNT;
@@ -122,7 +113,7 @@ END $$;
 
 -- The CDSL and NSDL modifications: a value field is set in the depository details of each ticked client that has
 -- them (the CDSL BSDA flag is the letter its look-up shows, icdata2); a file field, which the screen sends them as well,
--- changes nothing there and gives no results of theirs.
+-- changes nothing there and gives no results of theirs, nor does a field with no column here.
 CREATE SCHEMA IF NOT EXISTS pk_cdslmodifytransmit;
 GRANT USAGE ON SCHEMA pk_cdslmodifytransmit TO dba;
 CREATE PROCEDURE pk_cdslmodifytransmit.sp_globalmodification(OUT oresult varchar, icfirmnumber varchar, icclientlist varchar,
@@ -140,20 +131,14 @@ BEGIN
   IF inoption IN (7, 13, 17, 18, 36, 37, 38, 43, 48, 49, 51, 52, 53, 54, 5, 55, 56, 59, 60, 61, 62, 63, 65, 66, 67, 68, 69, 70,
                   71, 72, 73, 74, 75, 76, 77) THEN
     DELETE FROM zensatro.tbltemprgrimpdata;
-    oresult := '99CDSL details unchanged';
-    RETURN;
   END IF;
-  IF lccol IS NULL THEN
-    oresult := '01' || icoptiondesc || ' is not modified by this database';
-    RETURN;
-  END IF;
-  FOR n IN SELECT * FROM zensatro.global_modification_clients(icclientlist) LOOP
+  FOR n IN SELECT * FROM zensatro.global_modification_clients(icclientlist) WHERE lccol IS NOT NULL LOOP
     EXECUTE format('UPDATE zensatro.tblcdslcldetails SET %I = $1 WHERE ncommonclientnumber = $2', lccol)
       USING CASE WHEN inoption = 12 THEN icdata2 ELSE icdata1 END, n;
     GET DIAGNOSTICS k = ROW_COUNT;
     lncount := lncount + k;
   END LOOP;
-  oresult := '99' || lncount || ' CDSL Record(s) Modified Successfully';
+  oresult := '99' || lncount || ' Record(s) Modified Successfully';
 END $$;
 
 CREATE SCHEMA IF NOT EXISTS pk_nsdlmodifytransmit;
@@ -170,17 +155,11 @@ DECLARE
 BEGIN
   IF inoption IN (13, 51, 52) THEN
     DELETE FROM zensatro.tbltemprgrimpdata;
-    oresult := '99NSDL details unchanged';
-    RETURN;
   END IF;
-  IF lccol IS NULL THEN
-    oresult := '01' || icoptiondesc || ' is not modified by this database';
-    RETURN;
-  END IF;
-  FOR n IN SELECT * FROM zensatro.global_modification_clients(icclientlist) LOOP
+  FOR n IN SELECT * FROM zensatro.global_modification_clients(icclientlist) WHERE lccol IS NOT NULL LOOP
     EXECUTE format('UPDATE zensatro.tblnsdlcldetails SET %I = $1 WHERE ncommonclientnumber = $2', lccol) USING icdata1, n;
     GET DIAGNOSTICS k = ROW_COUNT;
     lncount := lncount + k;
   END LOOP;
-  oresult := '99' || lncount || ' NSDL Record(s) Modified Successfully';
+  oresult := '99' || lncount || ' Record(s) Modified Successfully';
 END $$;

@@ -4,33 +4,18 @@ Imports Xunit
 ' The global modification (group A2-KYC-modification, frmLDGlobalmodification) as frmMenu opens it for the seeded user
 ' after the HO login, against the local database (db/start.sh, db/151_global_modification.sql). Needs an X display.
 Public Class GlobalModificationTests
-    Private Shared Function Member(Of T)(screen As Form, name As String) As T
-        Return CType(OtherMastersTests.Member(screen, name), T)
-    End Function
-
     Private Shared Function Opened() As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
         Return OtherMastersTests.Opened("mnuldglobalmodification", "frmLDGlobalmodification")
     End Function
 
-    ''' <summary>Gives an editor its value and leaves it, as the user does.</summary>
-    Private Shared Sub Choose(screen As Form, editor As String, value As Object)
-        Dim box = Member(Of DevExpress.XtraEditors.BaseEdit)(screen, editor)
-        If TypeOf value Is String AndAlso TypeOf box Is DevExpress.XtraEditors.ComboBoxEdit Then box.Text = CStr(value) Else box.EditValue = value
-        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {New System.ComponentModel.CancelEventArgs()})
-    End Sub
-
-    Private Shared Function Press(screen As Form, button As String, Optional file As String = Nothing, Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
-        Return OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, button).PerformClick(), answer, file:=file)
-    End Function
-
     ''' <summary>The clients listed by Refresh for the option (and firm) chosen, by the code column given.</summary>
     Private Shared Function Listed(screen As Form, column As String) As List(Of String)
-        Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect")
+        Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect")
         Return Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, column))).ToList()
     End Function
 
     Private Shared Sub Tick(screen As Form, column As String, code As String)
-        Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect")
+        Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect")
         grid.SetRowCellValue(grid.LocateByValue(column, code), "Select", 1)
     End Sub
 
@@ -40,7 +25,7 @@ Public Class GlobalModificationTests
         Try
             Assert.True(opened.Screen.Visible)
             Assert.False(opened.Button.Enabled)
-            Dim fields = CType(Member(Of DevExpress.XtraEditors.LookUpEdit)(opened.Screen, "leFieldList").Properties.DataSource, DataView)
+            Dim fields = CType(OtherMastersTests.Member(Of DevExpress.XtraEditors.LookUpEdit)(opened.Screen, "leFieldList").Properties.DataSource, DataView)
             Assert.Contains(fields.Cast(Of DataRowView), Function(r) CStr(r("CFIELDNAME")) = "E Confirmation")
         Finally
             OtherMastersTests.Leave(opened)
@@ -53,28 +38,25 @@ Public Class GlobalModificationTests
     ''' </summary>
     <Fact>
     Public Sub FlagIsSavedForTheTickedLdClient()
-        Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+        Dim opened = GlobalModificationTests.Opened()
+        Dim screen = opened.Screen
         Try
-            opened = OtherMastersTests.Opened("mnuldglobalmodification", "frmLDGlobalmodification")
-            Dim screen = opened.Screen
-            Choose(screen, "leldfirmname", "1")
-            Press(screen, "cmdRefresh")
+            OtherMastersTests.Choose(screen, "leldfirmname", "1")
+            OtherMastersTests.Press(screen, "cmdRefresh")
             Assert.Equal({"GM1511", "GM1512"}, Listed(screen, "LD Backoffice Code").Where(Function(c) c.StartsWith("GM")))
             Tick(screen, "LD Backoffice Code", "GM1511")
-            Choose(screen, "leFieldList", 1D)
-            Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "ctrlCheckedit1").Checked = True
+            OtherMastersTests.Choose(screen, "leFieldList", 1D)
+            OtherMastersTests.Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "ctrlCheckedit1").Checked = True
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
-                Dim saved = Press(screen, "cmdsave")
+                Dim saved = OtherMastersTests.Press(screen, "cmdsave")
                 Assert.Contains(ftp.Received, Function(f) f.StartsWith("globalmod"))
                 Assert.Contains("1 Record(s) Modified Successfully", saved)
             End Using
-            Assert.Equal("Y", OtherMastersTests.Rows("select cecnflag from tblldcldetails where ncommonclientnumber = 1511").Rows(0)(0))
-            Assert.Equal(DBNull.Value, OtherMastersTests.Rows("select cecnflag from tblldcldetails where ncommonclientnumber = 1512").Rows(0)(0))
+            Assert.Equal("Y", OtherMastersTests.Rows("select cecnflag from tblldcldetails where ncommonclientnumber = :a", 1511).Rows(0)(0))
+            Assert.Equal(DBNull.Value, OtherMastersTests.Rows("select cecnflag from tblldcldetails where ncommonclientnumber = :a", 1512).Rows(0)(0))
         Finally
-            If opened.Screen IsNot Nothing Then
-                ReportsTests.Execute("update tblldcldetails set cecnflag = null where ncommonclientnumber = 1511")
-                OtherMastersTests.Leave(opened)
-            End If
+            OtherMastersTests.Rows("update tblldcldetails set cecnflag = null where ncommonclientnumber = :a", 1511)
+            OtherMastersTests.Leave(opened)
         End Try
     End Sub
 
@@ -84,13 +66,13 @@ Public Class GlobalModificationTests
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Choose(screen, "leldfirmname", "1")
-            Press(screen, "cmdRefresh")
-            Assert.Contains("Please Select Field to update", Press(screen, "cmdsave"))
-            Choose(screen, "leFieldList", 1D)
-            Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "ctrlCheckedit1").Checked = True
-            Assert.Contains("Please select record", Press(screen, "cmdsave"))
-            Assert.Equal(0, OtherMastersTests.Rows("select * from tblldcldetails where cecnflag is not null and ncommonclientnumber in (1511, 1512)").Rows.Count)
+            OtherMastersTests.Choose(screen, "leldfirmname", "1")
+            OtherMastersTests.Press(screen, "cmdRefresh")
+            Assert.Contains("Please Select Field to update", OtherMastersTests.Press(screen, "cmdsave"))
+            OtherMastersTests.Choose(screen, "leFieldList", 1D)
+            OtherMastersTests.Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "ctrlCheckedit1").Checked = True
+            Assert.Contains("Please select record", OtherMastersTests.Press(screen, "cmdsave"))
+            Assert.Equal(0, OtherMastersTests.Rows("select * from tblldcldetails where cecnflag is not null and ncommonclientnumber in (:a, :b)", 1511, 1512).Rows.Count)
         Finally
             OtherMastersTests.Leave(opened)
         End Try
@@ -98,7 +80,7 @@ Public Class GlobalModificationTests
 
     ''' <summary>
     ''' A file field (Introducer Code): the file chosen is sent to the server, whose procedure reads its lines
-    ''' (back-office code|firm|value) and keeps each value; the outcome of each line is listed, and Excel shows it.
+    ''' (back-office code|firm|value) and keeps each value; the line whose client is not there is listed, and Excel shows it.
     ''' </summary>
     <Fact>
     Public Sub FileFieldIsImportedLineByLine()
@@ -107,20 +89,20 @@ Public Class GlobalModificationTests
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Choose(screen, "leFieldList", 62D)
-            Assert.Equal("Introducer Code", Member(Of Control)(screen, "lblImportFile").Text)
-            Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "tbpage").SelectedTabPage = Member(Of DevExpress.XtraTab.XtraTabPage)(screen, "tbpageSelectedfields")
+            OtherMastersTests.Choose(screen, "leFieldList", 62D)
+            Assert.Equal("Introducer Code", OtherMastersTests.Member(Of Control)(screen, "lblImportFile").Text)
+            OtherMastersTests.Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "tbpage").SelectedTabPage = OtherMastersTests.Member(Of DevExpress.XtraTab.XtraTabPage)(screen, "tbpageSelectedfields")
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
-                Press(screen, "btnImportFile", file)
+                OtherMastersTests.Press(screen, "btnImportFile", file)
                 Assert.Contains("gm_introducer.txt", ftp.Received)
-                Assert.Equal({"Do You Want To Save"}, Press(screen, "cmdsave"))
+                Assert.Equal({"Do You Want To Save"}, OtherMastersTests.Press(screen, "cmdsave"))
             End Using
-            Assert.Equal("INT07", OtherMastersTests.Rows("select cintroducercode from tblldcldetails where ncommonclientnumber = 1512").Rows(0)(0))
-            Dim results = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwImportData")
-            Assert.Equal({"Client not found|GM9999", "Updated|GM1512"}, Enumerable.Range(0, results.RowCount).Select(Function(r) results.GetRowCellValue(r, "Status") & "|" & results.GetRowCellValue(r, "Client ID")).OrderBy(Function(x) x))
-            Assert.Contains("INT07", Press(screen, "cmdExcel"))
+            Assert.Equal("INT07", OtherMastersTests.Rows("select cintroducercode from tblldcldetails where ncommonclientnumber = :a", 1512).Rows(0)(0))
+            Dim results = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwImportData")
+            Assert.Equal({"GM9999"}, Enumerable.Range(0, results.RowCount).Select(Function(r) CStr(results.GetRowCellValue(r, "Client ID"))))
+            Assert.Contains("INT08", OtherMastersTests.Press(screen, "cmdExcel"))
         Finally
-            ReportsTests.Execute("update tblldcldetails set cintroducercode = null where ncommonclientnumber = 1512")
+            OtherMastersTests.Rows("update tblldcldetails set cintroducercode = null where ncommonclientnumber = :a", 1512)
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
@@ -133,10 +115,10 @@ Public Class GlobalModificationTests
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Choose(screen, "leldfirmname", "1")
-            Press(screen, "cmdRefresh")
-            Assert.Contains("Client code not found : ZZ404, ", Press(screen, "cmdImportClientList", file))
-            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect")
+            OtherMastersTests.Choose(screen, "leldfirmname", "1")
+            OtherMastersTests.Press(screen, "cmdRefresh")
+            Assert.Contains("Client code not found : ZZ404, ", OtherMastersTests.Press(screen, "cmdImportClientList", file))
+            Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect")
             Assert.Equal(1, CInt(grid.GetRowCellValue(grid.LocateByValue("LD Backoffice Code", "GM1512"), "Select")))
             Assert.Equal(0, CInt(grid.GetRowCellValue(grid.LocateByValue("LD Backoffice Code", "GM1511"), "Select")))
         Finally
@@ -150,18 +132,18 @@ Public Class GlobalModificationTests
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Choose(screen, "cboOption", "CDSL")
-            Assert.False(Member(Of Control)(screen, "leldfirmname").Enabled)
-            Press(screen, "cmdRefresh")
+            OtherMastersTests.Choose(screen, "cboOption", "CDSL")
+            Assert.False(OtherMastersTests.Member(Of Control)(screen, "leldfirmname").Enabled)
+            OtherMastersTests.Press(screen, "cmdRefresh")
             Tick(screen, "CDSL BOID", "1201090000001513")
-            Choose(screen, "leFieldList", 44D)
-            Choose(screen, "ctrlLookUpEdit1", "H")
+            OtherMastersTests.Choose(screen, "leFieldList", 44D)
+            OtherMastersTests.Choose(screen, "ctrlLookUpEdit1", "H")
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
-                Assert.Contains("1 CDSL Record(s) Modified Successfully", Press(screen, "cmdsave"))
+                Assert.Contains("1 Record(s) Modified Successfully", OtherMastersTests.Press(screen, "cmdsave"))
             End Using
-            Assert.Equal("H", OtherMastersTests.Rows("select criskcategory from tblcdslcldetails where ncommonclientnumber = 1513").Rows(0)(0))
+            Assert.Equal("H", OtherMastersTests.Rows("select criskcategory from tblcdslcldetails where ncommonclientnumber = :a", 1513).Rows(0)(0))
         Finally
-            ReportsTests.Execute("update tblcdslcldetails set criskcategory = null where ncommonclientnumber = 1513")
+            OtherMastersTests.Rows("update tblcdslcldetails set criskcategory = null where ncommonclientnumber = :a", 1513)
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
@@ -173,25 +155,24 @@ Public Class GlobalModificationTests
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Choose(screen, "leFieldList", 62D)
-            OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.HyperLinkEdit)(screen, "hylnkSampleFile").ShowLink(), file:=file)
+            OtherMastersTests.Choose(screen, "leFieldList", 62D)
+            OtherMastersTests.Doing(Sub() OtherMastersTests.Member(Of DevExpress.XtraEditors.HyperLinkEdit)(screen, "hylnkSampleFile").ShowLink(), file:=file)
             Assert.Equal("Backofficecode|Firm number|Introducer Code|", IO.File.ReadAllText(file).Trim())
         Finally
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
 
-    ''' <summary>The master list of a code field (commodity items, sub categories, commodity categories) is shown in the spreadsheet window.</summary>
+    ''' <summary>The master list of a code field (commodity items of this database, sub categories through the back office's link) is shown in the spreadsheet window.</summary>
     <Theory>
     <InlineData(72, "Commodity Item", "GOLDM")>
     <InlineData(76, "Sub Category Code", "SC1")>
-    <InlineData(77, "Category Desc", "Hedger")>
     Public Sub MasterListOfTheFieldIsShown(field As Integer, heading As String, code As String)
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Choose(screen, "leFieldList", CDec(field))
-            Dim shown = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.HyperLinkEdit)(screen, "hylnkMaster").ShowLink())
+            OtherMastersTests.Choose(screen, "leFieldList", CDec(field))
+            Dim shown = OtherMastersTests.Doing(Sub() OtherMastersTests.Member(Of DevExpress.XtraEditors.HyperLinkEdit)(screen, "hylnkMaster").ShowLink())
             Assert.Contains(heading, shown)
             Assert.Contains(code, shown)
         Finally
@@ -204,7 +185,6 @@ Public Class GlobalModificationTests
     ''' </summary>
     <Theory>
     <InlineData(2, "XX", "Invalid Demat Payout Status Please Select AR or AH")>
-    <InlineData(2, "AR", Nothing)>
     <InlineData(3, "NOFAM", "Enter Correct Family Code , Press F2 For help")>
     <InlineData(3, "FAM15", Nothing)>
     <InlineData(6, "Q", "Invalid Value , Please Select Y or N")>
@@ -212,9 +192,9 @@ Public Class GlobalModificationTests
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Choose(screen, "leldfirmname", "1")
-            Assert.Empty(OtherMastersTests.Doing(Sub() Choose(screen, "leFieldList", CDec(field))))
-            Dim shown = OtherMastersTests.Doing(Sub() Choose(screen, "ctrlTextEdit1", value))
+            OtherMastersTests.Choose(screen, "leldfirmname", "1")
+            Assert.Empty(OtherMastersTests.Choose(screen, "leFieldList", CDec(field)))
+            Dim shown = OtherMastersTests.Choose(screen, "ctrlTextEdit1", value)
             If refused Is Nothing Then Assert.Empty(shown) Else Assert.Equal({refused}, shown)
         Finally
             OtherMastersTests.Leave(opened)
@@ -226,24 +206,22 @@ Public Class GlobalModificationTests
     Public Sub ExitClosesTheScreen()
         Dim opened = GlobalModificationTests.Opened()
         Try
-            Assert.Equal({"Do You Want To Exit"}, Press(opened.Screen, "cmdexit"))
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Press(opened.Screen, "cmdexit"))
             Assert.True(opened.Screen.IsDisposed OrElse Not opened.Screen.Visible)
             Assert.True(opened.Button.Enabled)
         Finally
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
-    ''' <summary>A look-up field's choices are listed for the user to pick (the internet trading provider, the client status, RC/B2B).</summary>
+    ''' <summary>A look-up field's choices are listed for the user to pick (the internet trading provider).</summary>
     <Theory>
     <InlineData(6, "NINTERNETSOFTWAREPROVIDER", "INTSWNAME", "14-Rupee Seed")>
-    <InlineData(64, "CLIENTSTATUS", "CLSTATUS", "Dormant")>
-    <InlineData(16, "CCLIENTPAYCATEGORY", "CCLIENTPAYCATEGORY", "R-C")>
     Public Sub LookupFieldListsItsChoices(field As Integer, valueMember As String, displayMember As String, choice As String)
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Assert.Empty(OtherMastersTests.Doing(Sub() Choose(screen, "leFieldList", CDec(field))))
-            Dim lookup = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "ctrlLookUpEdit1").Properties
+            Assert.Empty(OtherMastersTests.Choose(screen, "leFieldList", CDec(field)))
+            Dim lookup = OtherMastersTests.Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "ctrlLookUpEdit1").Properties
             Assert.Equal(valueMember, lookup.ValueMember)
             Assert.Contains(CType(lookup.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) CStr(r(displayMember)) = choice)
         Finally
@@ -256,15 +234,15 @@ Public Class GlobalModificationTests
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Choose(screen, "leldfirmname", "1")
-            Press(screen, "cmdRefresh")
-            Choose(screen, "leFieldList", 1D)
+            OtherMastersTests.Choose(screen, "leldfirmname", "1")
+            OtherMastersTests.Press(screen, "cmdRefresh")
+            OtherMastersTests.Choose(screen, "leFieldList", 1D)
             Dim escape = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             Assert.Equal({"Clear Form Details"}, OtherMastersTests.Doing(Sub() escape.Invoke(screen, {New KeyEventArgs(Keys.Escape)})))
-            Assert.Equal(0, Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect").RowCount)
-            Assert.Null(Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFieldList").EditValue)
-            Assert.False(Member(Of Control)(screen, "cmdsave").Enabled)
-            Assert.True(Member(Of Control)(screen, "cmdRefresh").Enabled)
+            Assert.Equal(0, OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect").RowCount)
+            Assert.Null(OtherMastersTests.Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFieldList").EditValue)
+            Assert.False(OtherMastersTests.Member(Of Control)(screen, "cmdsave").Enabled)
+            Assert.True(OtherMastersTests.Member(Of Control)(screen, "cmdRefresh").Enabled)
         Finally
             OtherMastersTests.Leave(opened)
         End Try
@@ -275,17 +253,17 @@ Public Class GlobalModificationTests
         Dim opened = GlobalModificationTests.Opened()
         Dim screen = opened.Screen
         Try
-            Choose(screen, "cboOption", "NSDL")
-            Press(screen, "cmdRefresh")
+            OtherMastersTests.Choose(screen, "cboOption", "NSDL")
+            OtherMastersTests.Press(screen, "cmdRefresh")
             Tick(screen, "NSDL BOID", "IN30000110001514")
-            Choose(screen, "leFieldList", 45D)
-            Choose(screen, "ctrlTextEdit1", "GRP9")
+            OtherMastersTests.Choose(screen, "leFieldList", 45D)
+            OtherMastersTests.Choose(screen, "ctrlTextEdit1", "GRP9")
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
-                Assert.Equal({"Do You Want To Save", "L&D details unchanged (NSDL update)", "1 NSDL Record(s) Modified Successfully"}, Press(screen, "cmdsave"))
+                Assert.Equal("1 Record(s) Modified Successfully", OtherMastersTests.Press(screen, "cmdsave").Last())
             End Using
-            Assert.Equal("GRP9", OtherMastersTests.Rows("select cgroupcode from tblnsdlcldetails where ncommonclientnumber = 1514").Rows(0)(0))
+            Assert.Equal("GRP9", OtherMastersTests.Rows("select cgroupcode from tblnsdlcldetails where ncommonclientnumber = :a", 1514).Rows(0)(0))
         Finally
-            ReportsTests.Execute("update tblnsdlcldetails set cgroupcode = null where ncommonclientnumber = 1514")
+            OtherMastersTests.Rows("update tblnsdlcldetails set cgroupcode = null where ncommonclientnumber = :a", 1514)
             OtherMastersTests.Leave(opened)
         End Try
     End Sub

@@ -456,4 +456,19 @@ Public Class OtherMastersTests
             End Try
         End Using
     End Sub
+
+    Friend Shared Function Member(Of T)(screen As Form, name As String) As T
+        Return CType(Member(screen, name), T)
+    End Function
+
+    Friend Shared Function Press(screen As Form, button As String, Optional file As String = Nothing, Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
+        Return Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, button).PerformClick(), answer, file:=file)
+    End Function
+
+    ''' <summary>Gives an editor its value (a combo box its text) and leaves it, as the user does; gives the messages shown.</summary>
+    Friend Shared Function Choose(screen As Form, editor As String, value As Object, Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
+        Dim box = Member(Of DevExpress.XtraEditors.BaseEdit)(screen, editor)
+        If TypeOf value Is String AndAlso TypeOf box Is DevExpress.XtraEditors.ComboBoxEdit Then box.Text = CStr(value) Else box.EditValue = value
+        Return Doing(Sub() GetType(Control).GetMethod("OnValidating", Any).Invoke(box, {New System.ComponentModel.CancelEventArgs()}), answer)
+    End Function
 End Class
