@@ -108,10 +108,10 @@ Namespace IxtaNorService
         ''' server defines what it accepts.
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/getBelbenixClientDetails", ReplyAction:="http://tempuri.org/IService1/getBelbenixClientDetailsResponse")>  _
-        Function getBelbenixClientDetails(ByVal tcdatecriteria As String, ByVal tcstartdate As String, ByVal tcenddate As String, ByVal tnEntiredate As Integer, ByVal tcLdclientcode As String, ByVal tcNSDLboid As String, ByVal tcCDSLboid As String, ByVal tcPannumber As String) As String
+        Function getBonanzaClientDetails(ByVal tcdatecriteria As String, ByVal tcstartdate As String, ByVal tcenddate As String, ByVal tnEntiredate As Integer, ByVal tcLdclientcode As String, ByVal tcNSDLboid As String, ByVal tcCDSLboid As String, ByVal tcPannumber As String) As String
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/getBelbenixClientDetails", ReplyAction:="http://tempuri.org/IService1/getBelbenixClientDetailsResponse")>  _
-        Function getBelbenixClientDetailsAsync(ByVal tcdatecriteria As String, ByVal tcstartdate As String, ByVal tcenddate As String, ByVal tnEntiredate As Integer, ByVal tcLdclientcode As String, ByVal tcNSDLboid As String, ByVal tcCDSLboid As String, ByVal tcPannumber As String) As System.Threading.Tasks.Task(Of String)
+        Function getBonanzaClientDetailsAsync(ByVal tcdatecriteria As String, ByVal tcstartdate As String, ByVal tcenddate As String, ByVal tnEntiredate As Integer, ByVal tcLdclientcode As String, ByVal tcNSDLboid As String, ByVal tcCDSLboid As String, ByVal tcPannumber As String) As System.Threading.Tasks.Task(Of String)
         
         ''' <summary>
         ''' Eight positional parameters, seven of them String. Swapping two names or numbers still

@@ -187,12 +187,12 @@ Namespace IxtaNorService
         ''' tnEntiredate is the only non-String parameter. As an Integer it cannot be Nothing, so
         ''' leaving it unset sends 0.
         ''' </summary>
-        Public Function getBonanzaClientDetails(ByVal tcdatecriteria As String, ByVal tcstartdate As String, ByVal tcenddate As String, ByVal tnEntiredate As Integer, ByVal tcLdclientcode As String, ByVal tcNSDLboid As String, ByVal tcCDSLboid As String, ByVal tcPannumber As String) As String Implements WindowsApplication1.IxtaNorService.IService1.getBelbenixClientDetails
-            Return MyBase.Channel.getBelbenixClientDetails(tcdatecriteria, tcstartdate, tcenddate, tnEntiredate, tcLdclientcode, tcNSDLboid, tcCDSLboid, tcPannumber)
+        Public Function getBonanzaClientDetails(ByVal tcdatecriteria As String, ByVal tcstartdate As String, ByVal tcenddate As String, ByVal tnEntiredate As Integer, ByVal tcLdclientcode As String, ByVal tcNSDLboid As String, ByVal tcCDSLboid As String, ByVal tcPannumber As String) As String Implements WindowsApplication1.IxtaNorService.IService1.getBonanzaClientDetails
+            Return MyBase.Channel.getBonanzaClientDetails(tcdatecriteria, tcstartdate, tcenddate, tnEntiredate, tcLdclientcode, tcNSDLboid, tcCDSLboid, tcPannumber)
         End Function
         
-        Public Function getBonanzaClientDetailsAsync(ByVal tcdatecriteria As String, ByVal tcstartdate As String, ByVal tcenddate As String, ByVal tnEntiredate As Integer, ByVal tcLdclientcode As String, ByVal tcNSDLboid As String, ByVal tcCDSLboid As String, ByVal tcPannumber As String) As System.Threading.Tasks.Task(Of String) Implements WindowsApplication1.IxtaNorService.IService1.getBelbenixClientDetailsAsync
-            Return MyBase.Channel.getBelbenixClientDetailsAsync(tcdatecriteria, tcstartdate, tcenddate, tnEntiredate, tcLdclientcode, tcNSDLboid, tcCDSLboid, tcPannumber)
+        Public Function getBonanzaClientDetailsAsync(ByVal tcdatecriteria As String, ByVal tcstartdate As String, ByVal tcenddate As String, ByVal tnEntiredate As Integer, ByVal tcLdclientcode As String, ByVal tcNSDLboid As String, ByVal tcCDSLboid As String, ByVal tcPannumber As String) As System.Threading.Tasks.Task(Of String) Implements WindowsApplication1.IxtaNorService.IService1.getBonanzaClientDetailsAsync
+            Return MyBase.Channel.getBonanzaClientDetailsAsync(tcdatecriteria, tcstartdate, tcenddate, tnEntiredate, tcLdclientcode, tcNSDLboid, tcCDSLboid, tcPannumber)
         End Function
         
         Public Function getClientconfirm_new(ByVal Financialyear As String, ByVal tlCashsegment As Boolean, ByVal tcFormcode As String, ByVal tcFirstname As String, ByVal tcMiddlename As String, ByVal tcLastname As String, ByVal tcPannumber As String, ByVal tcMobileno As String) As String Implements WindowsApplication1.IxtaNorService.IService1.getClientconfirm_new
