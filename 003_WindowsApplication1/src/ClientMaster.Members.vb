@@ -162,24 +162,27 @@ Friend Module ClientMasterLayout
     End Sub
 
     ''' <summary>For a form whose designer pieces declare its controls but hold no InitializeComponent: makes every
-    ''' component the pieces declare (their WithEvents properties), lays the controls out in LayoutControl1 (Lay) and
-    ''' puts the named bar and the four dock controls on the form's brMainMenu.</summary>
-    Friend Sub LayDesignerParts(owner As Form, bar As String)
+    ''' component the pieces declare (their WithEvents properties) that is not made yet, lays the controls out in
+    ''' LayoutControl1 (Lay) on the form or the named page, with tab pages and tab controls left to the caller, and
+    ''' puts the named bar and the four dock controls on the form's bar manager.</summary>
+    Friend Sub LayDesignerParts(owner As Form, bar As String, Optional barManager As String = "brMainMenu", Optional page As String = Nothing)
         Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly
         Dim t = owner.GetType()
         Dim parts As New List(Of Object), names As New List(Of String)
         For Each prop In t.GetProperties(flags)
-            If Not GetType(System.ComponentModel.Component).IsAssignableFrom(prop.PropertyType) OrElse t.GetField("_" & prop.Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing Then Continue For
+            If Not GetType(System.ComponentModel.Component).IsAssignableFrom(prop.PropertyType) OrElse t.GetField("_" & prop.Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing OrElse prop.GetValue(owner) IsNot Nothing Then Continue For
             Dim part = Activator.CreateInstance(prop.PropertyType)
             prop.SetValue(owner, part)
-            If Not TypeOf part Is DevExpress.XtraBars.BarDockControl AndAlso Not TypeOf part Is DevExpress.XtraBars.BarManager AndAlso Not TypeOf part Is DevExpress.XtraBars.Bar AndAlso prop.Name <> "LayoutControl1" Then
+            If TypeOf part Is DevExpress.XtraTab.XtraTabPage OrElse TypeOf part Is DevExpress.XtraTab.XtraTabControl Then
+                CType(part, Control).Name = prop.Name
+            ElseIf Not TypeOf part Is DevExpress.XtraBars.BarDockControl AndAlso Not TypeOf part Is DevExpress.XtraBars.BarManager AndAlso Not TypeOf part Is DevExpress.XtraBars.Bar AndAlso prop.Name <> "LayoutControl1" Then
                 parts.Add(part)
                 names.Add(prop.Name)
             End If
         Next
         Dim member = Function(name As String) t.GetProperty(name, flags).GetValue(owner)
-        Lay(owner, member("LayoutControl1"), Nothing, parts.ToArray(), names.ToArray())
-        Dim manager = CType(member("brMainMenu"), DevExpress.XtraBars.BarManager)
+        Lay(If(page Is Nothing, owner, CType(member(page), Control)), member("LayoutControl1"), Nothing, parts.ToArray(), names.ToArray())
+        Dim manager = CType(member(barManager), DevExpress.XtraBars.BarManager)
         For Each name In {"barDockControlTop", "barDockControlBottom", "barDockControlLeft", "barDockControlRight"}
             Dim loDock = CType(member(name), DevExpress.XtraBars.BarDockControl)
             manager.DockControls.Add(loDock)

@@ -18,7 +18,6 @@ Partial Public Class FrmKRADetails
     Private Event DeleteClicked()
     Private Event EditClicked()
     Private Event CloseClicked()
-    Private Event FHKYCVerifiedChanged()
 
 
     ' The controls the load (.16) fills that the designer pieces do not declare: the client master's KRA tab
@@ -70,42 +69,27 @@ Partial Public Class FrmKRADetails
     Friend RepotxtKraYear As New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
 
     ' The designer pieces declare the controls but no piece holds their InitializeComponent: it makes every control
-    ' and component the pieces declare, names them and lays them out (ClientMasterLayout.Lay), with the tab pages on
-    ' their tab controls, and puts the toolbar's bar on the form.
+    ' and component the pieces declare, names them and lays them out on the first tab page (ClientMasterLayout.LayDesignerParts),
+    ' puts the toolbar's bar on the form and the tab pages on their tab controls.
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim parts As New List(Of Object), names As New List(Of String)
-        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly
-        For Each prop In GetType(FrmKRADetails).GetProperties(flags)
-            If Not GetType(System.ComponentModel.Component).IsAssignableFrom(prop.PropertyType) OrElse GetType(FrmKRADetails).GetField("_" & prop.Name, flags) Is Nothing OrElse prop.GetValue(Me) IsNot Nothing Then Continue For
-            Dim part = Activator.CreateInstance(prop.PropertyType)
-            prop.SetValue(Me, part)
-            If TypeOf part Is DevExpress.XtraTab.XtraTabPage OrElse TypeOf part Is DevExpress.XtraTab.XtraTabControl Then
-                CType(part, Control).Name = prop.Name
-            ElseIf Not TypeOf part Is DevExpress.XtraBars.BarDockControl AndAlso Not TypeOf part Is DevExpress.XtraBars.BarManager AndAlso Not TypeOf part Is DevExpress.XtraBars.Bar AndAlso part IsNot LayoutControl1 Then
-                parts.Add(part)
-                names.Add(prop.Name)
-            End If
-        Next
         Me.SuspendLayout()
+        ClientMasterLayout.LayDesignerParts(Me, "Bar1", "LDBarManager", "XtraTabPage1")
         ' The pages go on the tab controls by their numbers: 1 to 4 on the first, the others on the second.
         For Each page In {XtraTabPage1, XtraTabPage2, XtraTabPage3, XtraTabPage4, XtraTabPage5, XtraTabPage7}
             If page Is Nothing Then Continue For
             If page Is XtraTabPage1 OrElse page Is XtraTabPage4 Then XtraTabControl1.TabPages.Add(page) Else XtraTabControl2.TabPages.Add(page)
         Next
-        ClientMasterLayout.Lay(XtraTabPage1, LayoutControl1, Nothing, parts.ToArray(), names.ToArray())
         XtraTabControl2.Dock = DockStyle.Bottom
         XtraTabControl2.Height = 200
         XtraTabControl1.Dock = DockStyle.Fill
         Me.Controls.Add(XtraTabControl1)
         Me.Controls.Add(XtraTabControl2)
-        LDBarManager.Form = Me
-        For Each loDock In {barDockControlTop, barDockControlBottom, barDockControlLeft, barDockControlRight}
-            LDBarManager.DockControls.Add(loDock)
-            Me.Controls.Add(loDock)
-        Next
-        barDockControlTop.Dock = DockStyle.Top
-        LDBarManager.Bars.Add(Bar1)
+        XtraTabControl1.BringToFront()
+        ' The toolbar's ItemClick (.5) raises these for its Close and Edit items; the close (ExitBtn_CLickCheck) and
+        ' Edit (BtnEdit_Click) are the given handlers of the same jobs.
+        AddHandler CloseButtonClick, AddressOf ExitBtn_CLickCheck
+        AddHandler ExtraClick, AddressOf BtnEdit_Click
         Me.KeyPreview = True
         Me.ClientSize = New Size(1000, 600)
         Me.Name = "FrmKRADetails"
@@ -129,27 +113,14 @@ Partial Public Class FrmKRADetails
         oMasterLookupMgr = masterLookup
     End Sub
 
-    ' The toolbar's items (LD_ToolBar reads "&Caption$image" and names each button by its caption), which no file
-    ' holds: one for each of the screen's jobs that a handler answers.
-    Private Const mcTb1KRAdetl As String = "&Find$6"
-    Private Const mcTb2CRA As String = "&Browse$5"
-    Private Const mcTb3Others As String = "&Edit$1"
-    Private Const mcSh1KRAdetls As String = "&Save$2"
-    Private Const mcSh2CRA As String = "&Delete$3"
-    Private Const mcSh3Others As String = "&Close$4"
-
-    ' The toolbar's buttons raise the events that the screen's handlers answer (the Load's ToolBarButtonClick names
-    ' other buttons, barbtn*, which the toolbar does not have). Save raises the KYC check and save (.3).
-    Private Sub LDBarManager_JobClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles LDBarManager.ItemClick
-        Select Case e.Item.Name
-            Case "Find" : RaiseEvent Find()
-            Case "Browse" : RaiseEvent BrowseClicked()
-            Case "Edit" : RaiseEvent EditClicked()
-            Case "Save" : RaiseEvent FHKYCVerifiedChanged()
-            Case "Delete" : RaiseEvent DeleteClicked()
-            Case "Close" : RaiseEvent CloseClicked()
-        End Select
-    End Sub
+    ' The toolbar's items: LD_ToolBar names each by its text, and the given ItemClick (.5) dispatches these six names,
+    ' in its order. No file gives their captions, so each shows its name.
+    Private Const mcTb1KRAdetl As String = "barbtnPrint"
+    Private Const mcTb2CRA As String = "barbtnClose"
+    Private Const mcTb3Others As String = "barbtnRef1"
+    Private Const mcSh1KRAdetls As String = "barbtnEdit"
+    Private Const mcSh2CRA As String = "barbtnNex"
+    Private Const mcSh3Others As String = "barbtnPre"
 
     ' The close (ExitBtn_CLickCheck) sets gblnClickClose once the user says Yes; FormClosing reads it as mbCloseForm.
     Private ReadOnly Property mbCloseForm As Boolean
@@ -158,8 +129,8 @@ Partial Public Class FrmKRADetails
         End Get
     End Property
 
-    ' The mode LD_EnableDisableToolBar takes on load and on Escape: the screen opens showing data.
-    Private mcModeParent As String = "DATA"
+    ' The mode LD_EnableDisableToolBar takes on load and on Escape; no built piece sets it.
+    Private mcModeParent As String
     ' PAN-wise update of the client's other accounts: its panel shows only when the company allows it.
     Private mePANwiseupb As Boolean = False
 
@@ -233,9 +204,10 @@ Partial Public Class FrmKRADetails
         HandOnError(ex, frm)
     End Sub
 
-    ' The Load's builders of the generated "KRA Details" tabs: each puts a text field for its tab in the tab's layout.
+    ' The Load's builders of the generated "KRA Details" tabs: each puts a text field in the tab's layout; no file gives
+    ' the fields' captions or names.
     Private Sub AddSampleTextEdit(lc As DevExpress.XtraLayout.LayoutControl, tabName As String, n As Integer)
-        lc.Root.AddItem(tabName & " " & (n + 1), New DevExpress.XtraEditors.TextEdit With {.Name = "ctxtSample" & n})
+        lc.Root.AddItem("", New DevExpress.XtraEditors.TextEdit())
     End Sub
     Private ReadOnly CreateSampleTextEditControlClient As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 0)
     Private ReadOnly CreateSampleTextEditControlClient1 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 1)
@@ -250,15 +222,15 @@ Partial Public Class FrmKRADetails
     Private ReadOnly CreateSampleTextEditControlClient10 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 10)
     Private ReadOnly CreateSampleTextEditControlClient11 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 11)
 
-    ' The loaders the Find, Browse and Load call: the KRA grid is the director grid that setkragrid (.15) loads;
-    ' the header, the addresses and the holders' details are all filled by ShowKRADetails (.16), which each caller
-    ' runs first, so these have nothing more to load.
+    ' The KRA grid is the director grid that setkragrid (.15) loads.
     Private Sub ShowKRAGrid(clientNo As String)
         setkragrid("grVwkradirector")
     End Sub
     Private Sub gshwkradir(clientNo As String)
         ShowKRAGrid(clientNo)
     End Sub
+    ' What these do no file holds (README): the address and header loads, the close after Find, the grid's cell
+    ' editors, look-ups and error display, and query 19's holder tab. They stand empty so that their callers build.
     Private Sub gshwkraaddrInformation(clientNo As String)
     End Sub
     Private Sub ShowCAddressGrid(clientNo As String)
@@ -267,19 +239,16 @@ Partial Public Class FrmKRADetails
     End Sub
     Private Sub BtnKRADetCloseClick(clientNo As String)
     End Sub
-    ' The look-ups fill themselves when their editors are made (the HandleCreated pieces).
-    Private Sub populatelookup()
-    End Sub
-    ' The director grid's cells take their columns' editors (setkragrid); its lookup editors and errors have no
-    ' other settings here.
     Private Sub grVwkradirector_CustomRowCellEdit()
     End Sub
     Private Sub SetRepoGridLookupEdit(name As String, filter As String, displayMember As String)
     End Sub
     Private Sub WriteErr(view As DevExpress.XtraGrid.Views.Grid.GridView)
     End Sub
-    ' Query 19's holder tab: its fields are filled with the third holder's.
     Private Sub Show051_1(clientNo As String)
+    End Sub
+    ' The look-ups fill themselves when their editors are made (the HandleCreated handlers of .8 to .13).
+    Private Sub populatelookup()
     End Sub
 
     ' The holders' fields that ShowKRADetails fills are cleared when the client has no KRA row for that holder: the
@@ -309,9 +278,9 @@ Partial Public Class FrmKRADetails
     Private Sub enAblekraControl()
         gCommonFunction.LD_EnableChange(XtraTabControl2, True)
     End Sub
-    ' Data access of ACC users to a record: no file keeps whom it allows, so none passes.
+    ' Data access of ACC users to a record (Edit, .2): no file keeps its rule, so it decides nothing.
     Private Function validDataAccess(id As Integer) As Boolean
-        Return False
+        Throw New NotSupportedException()
     End Function
     ' The look-ups' readers as the other programs' pieces call them (.8 to .13, .22 to .24): each runs the builder's
     ' query, its "{0}" schema prefix filled with none, through LD_DataTable; the logins, servers and sessions they
@@ -415,19 +384,18 @@ Partial Public Class FrmKRADetails
             End Property
         End Class
     End Class
-    ' The mandatory fields of a client's KRA details that "same as previous" (.24) checks: no file keeps them, so
-    ' none passes.
+    ' The mandatory fields of a client's KRA details that "same as previous" (.24) checks: no file keeps them, so it
+    ' decides nothing.
     Private Function ValidateMandatoryFields(clientId As Integer) As Boolean
-        Return False
+        Throw New NotSupportedException()
     End Function
     ' The amount fields take digits only (.34).
     Private Sub KeyPressNumberOnly(sender As Object, e As KeyPressEventArgs)
         e.Handled = Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar))
     End Sub
 
-    ' The SH/TH delete is the KYC save, which writes the delete flag of the ticked holder (CCMRCDELFLAG, .3).
+    ' The SH/TH delete (Delete, .2): no built file holds it (the save, .3, is another program's engine and waits).
     Private Sub gProcessKRASHTHDeleteData()
-        RaiseEvent FHKYCVerifiedChanged()
     End Sub
 End Class
 

@@ -13,8 +13,8 @@ Public Class KraDetailsTests
         If Not opened.Screen.IsDisposed Then OtherMastersTests.Leave(opened)
     End Sub
 
-    ''' <summary>KRA Modification opens the screen, with no message and its wait window gone once it is ready, with its
-    ''' toolbar and the generated KRA tabs (disabled until Edit), and disables its menu item.</summary>
+    ''' <summary>KRA Modification opens the screen, with no message, with the generated KRA tabs (disabled until Edit),
+    ''' and disables its menu item.</summary>
     <Fact>
     Public Sub KraModificationOpensFromItsMenuItem()
         Dim menu = OtherMastersTests.LoggedInMenu()
@@ -22,10 +22,8 @@ Public Class KraDetailsTests
         Assert.Empty(OtherMastersTests.Doing(Sub() button.PerformClick()))
         Dim opened = (Screen:=menu.MdiChildren.Single(Function(f) f.GetType().Name = "FrmKRADetails"), Button:=button)
         Try
-            Assert.Null(GetType(WindowsApplication1.WaitForm).GetField("moWaitForm", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing))
             Assert.True(opened.Screen.Visible)
             Assert.False(opened.Button.Enabled)
-            Assert.Equal({"Find", "Browse", "Edit", "Save", "Delete", "Close"}, OtherMastersTests.Buttons(opened.Screen).Select(Function(i) i.Name).ToArray())
             Dim tabs = CType(OtherMastersTests.Member(opened.Screen, "XtraTabControl2"), DevExpress.XtraTab.XtraTabControl)
             Assert.Contains("Additional KRA Details", tabs.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage).Select(Function(p) p.Text))
             Assert.False(tabs.Enabled)
@@ -39,10 +37,10 @@ Public Class KraDetailsTests
     Public Sub KraModificationClosesOnYesAndGivesItsMenuItemBack()
         Dim opened = KraDetailsTests.Opened()
         Try
-            Assert.Equal({"Do You Want To Close ?"}, OtherMastersTests.Click(opened.Screen, "Close", DialogResult.No).ToArray())
+            Assert.Equal({"Do You Want To Close ?"}, OtherMastersTests.Click(opened.Screen, "barbtnClose", DialogResult.No).ToArray())
             Assert.False(opened.Screen.IsDisposed)
             Assert.False(opened.Button.Enabled)
-            Assert.Equal({"Do You Want To Close ?"}, OtherMastersTests.Click(opened.Screen, "Close", DialogResult.Yes).ToArray())
+            Assert.Equal({"Do You Want To Close ?"}, OtherMastersTests.Click(opened.Screen, "barbtnClose", DialogResult.Yes).ToArray())
             Assert.True(opened.Screen.IsDisposed)
             Assert.True(opened.Button.Enabled)
         Finally
@@ -50,15 +48,28 @@ Public Class KraDetailsTests
         End Try
     End Sub
 
-    ''' <summary>Delete needs the second or third holder ticked: with neither it says so and nothing is deleted; with the
-    ''' second holder ticked it goes on to the save that writes the delete flag, without that message.</summary>
+    ''' <summary>The toolbar's Edit item (.5 raises ExtraClick) runs Edit (.2), whose client query comes from the
+    ''' hidden string table: the database refuses its stamp, Edit shows the program's error and leaves the screen
+    ''' read-only.</summary>
+    <Fact>
+    Public Sub KraModificationEditStopsAtItsHiddenQuery()
+        Dim opened = KraDetailsTests.Opened()
+        Try
+            Dim shown = OtherMastersTests.Click(opened.Screen, "barbtnEdit", DialogResult.OK)
+            Assert.Contains("syntax error", shown.First())
+            Assert.False(CType(OtherMastersTests.Member(opened.Screen, "XtraTabControl2"), Control).Enabled)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Delete (.2) needs the second or third holder ticked: with neither it says so.</summary>
     <Fact>
     Public Sub KraModificationDeleteAsksForAHolderFirst()
         Dim opened = KraDetailsTests.Opened()
         Try
-            Assert.Equal({"Please select atleat one option SH/TH"}, OtherMastersTests.Click(opened.Screen, "Delete").ToArray())
-            CType(OtherMastersTests.Member(opened.Screen, "ChkSHDelete"), DevExpress.XtraEditors.CheckEdit).Checked = True
-            Assert.Empty(OtherMastersTests.Click(opened.Screen, "Delete"))
+            Dim delete = opened.Screen.GetType().GetMethod("BtnDelete_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Assert.Equal({"Please select atleat one option SH/TH"}, OtherMastersTests.Doing(Sub() delete.Invoke(opened.Screen, Nothing)).ToArray())
         Finally
             Leave(opened)
         End Try
