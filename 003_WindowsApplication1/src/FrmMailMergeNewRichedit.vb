@@ -5,7 +5,7 @@ Imports System.ComponentModel
 
 Partial Public Class FrmMailMergeNewRichedit
     Inherits DevExpress.XtraEditors.XtraForm
-    Private c14dc4d9078dab3e9fad72f327397b567 As System.ComponentModel.IContainer
+    Private components As System.ComponentModel.IContainer
     ''' <summary>
     ''' Created with the form, so this stays non-Nothing unless another caller reassigns it.
     ''' </summary>
@@ -32,7 +32,7 @@ Partial Public Class FrmMailMergeNewRichedit
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         ' Only an explicit Dispose releases the container; a finalizer call (disposing False)
         ' leaves managed objects alone.
-        If disposing AndAlso c14dc4d9078dab3e9fad72f327397b567 IsNot Nothing Then c14dc4d9078dab3e9fad72f327397b567.Dispose()
+        If disposing AndAlso components IsNot Nothing Then components.Dispose()
         ' The base form is disposed in every case, whether or not the container exists.
         MyBase.Dispose(disposing)
     End Sub

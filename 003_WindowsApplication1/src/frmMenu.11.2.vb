@@ -442,6 +442,12 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+    Private Sub mnuMailmerge_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuMailmerge.ItemClick
+        Call MainformDisplay()
+        FrmMailMergeNewRichedit.MdiParent = Me
+        FrmMailMergeNewRichedit.Show()
+    End Sub
+
     Private Sub mnuclverifyforbrokmodification_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuclverifyforbrokmodification.ItemClick
         Dim lcmenuname As String = "ClientBrokVerify"
         Dim lcformName As String = "Client Brokerage Slab Verify"

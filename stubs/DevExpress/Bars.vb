@@ -475,6 +475,11 @@ Namespace DevExpress.XtraBars
         End Sub
     End Class
 
+    ''' <summary>Items shown side by side as one group of a ribbon page.</summary>
+    Public Class BarButtonGroup
+        Inherits BarCustomContainerItem
+    End Class
+
     ''' <summary>The bar item that lists the manager's toolbars.</summary>
     Public Class BarToolbarsListItem
         Inherits BarItem
@@ -587,6 +592,11 @@ Namespace DevExpress.XtraBars
         Public Overloads Function Add(item As BarItem, beginGroup As Boolean) As BarItemLink
             Dim l As New BarItemLink(item) With {.BeginGroup = beginGroup}
             Add(l)
+            Return l
+        End Function
+        Public Overloads Function Add(item As BarItem, keyTip As String) As BarItemLink
+            Dim l = Add(item, False)
+            l.KeyTip = keyTip
             Return l
         End Function
         Protected Overrides Sub InsertItem(index As Integer, link As BarItemLink)

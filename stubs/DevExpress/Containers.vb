@@ -1051,6 +1051,105 @@ Namespace DevExpress.XtraRichEdit
     End Class
 End Namespace
 
+Namespace DevExpress.XtraRichEdit.UI
+    ' The rich editor's ribbon: pages, groups and command items the designer places; the controller
+    ' names the editor that the items act on.
+    Public Class RichEditBarController
+        Inherits Component
+        Implements ISupportInitialize
+        Public Sub New()
+        End Sub
+        Public Sub New(container As IContainer)
+            container?.Add(Me)
+        End Sub
+        Public Property Control As RichEditControl
+        Public ReadOnly Property BarItems As New List(Of XtraBars.BarItem)
+        Private Sub InitBegin() Implements ISupportInitialize.BeginInit
+        End Sub
+        Private Sub InitEnd() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+    Public Class HomeRibbonPage : Inherits XtraBars.Ribbon.RibbonPage : End Class
+    Public Class MailingsRibbonPage : Inherits XtraBars.Ribbon.RibbonPage : End Class
+    Public Class FileRibbonPage : Inherits XtraBars.Ribbon.RibbonPage : End Class
+    Public Class ClipboardRibbonPageGroup : Inherits XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class FontRibbonPageGroup : Inherits XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class ParagraphRibbonPageGroup : Inherits XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class StylesRibbonPageGroup : Inherits XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class EditingRibbonPageGroup : Inherits XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class MailMergeRibbonPageGroup : Inherits XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class CommonRibbonPageGroup : Inherits XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class HeaderFooterRibbonPageGroup : Inherits XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class TextRibbonPageGroup : Inherits XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class SymbolsRibbonPageGroup : Inherits XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class PasteItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class CutItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class CopyItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class PasteSpecialItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class FontSizeIncreaseItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class FontSizeDecreaseItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class ChangeFontColorItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class ChangeFontBackColorItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class ChangeParagraphBackColorItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class MakeTextUpperCaseItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class MakeTextLowerCaseItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class ToggleTextCaseItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class ClearFormattingItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class DecreaseIndentItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class IncreaseIndentItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class SetSingleParagraphSpacingItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class SetSesquialteralParagraphSpacingItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class SetDoubleParagraphSpacingItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class ShowLineSpacingFormItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class AddSpacingBeforeParagraphItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class RemoveSpacingBeforeParagraphItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class AddSpacingAfterParagraphItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class RemoveSpacingAfterParagraphItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class FindItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class ReplaceItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class InsertMergeFieldItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class ShowAllFieldCodesItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class ShowAllFieldResultsItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class QuickPrintItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class PrintItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class PrintPreviewItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class UndoItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class RedoItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class FileNewItem : Inherits XtraBars.BarButtonItem : End Class
+    Public Class ToggleFontBoldItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleFontItalicItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleFontUnderlineItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleFontDoubleUnderlineItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleFontStrikeoutItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleFontDoubleStrikeoutItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleFontSuperscriptItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleFontSubscriptItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleBulletedListItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleNumberingListItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleMultiLevelListItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleParagraphAlignmentLeftItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleParagraphAlignmentCenterItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleParagraphAlignmentRightItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleParagraphAlignmentJustifyItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleShowWhitespaceItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ToggleViewMergedDataItem : Inherits XtraBars.BarCheckItem : End Class
+    Public Class ChangeFontNameItem : Inherits XtraBars.BarEditItem : End Class
+    Public Class ChangeFontSizeItem : Inherits XtraBars.BarEditItem : End Class
+    Public Class ChangeTextCaseItem : Inherits XtraBars.BarSubItem : End Class
+    Public Class ChangeParagraphLineSpacingItem : Inherits XtraBars.BarSubItem : End Class
+    Public Class GalleryChangeStyleItem
+        Inherits XtraBars.BarButtonItem
+        Public ReadOnly Property Gallery As New XtraBars.Ribbon.RibbonGallery
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraRichEdit.Design
+    Public Class RepositoryItemRichEditFontSizeEdit
+        Inherits XtraEditors.Repository.RepositoryItemComboBox
+        Public Property Control As RichEditControl
+    End Class
+End Namespace
+
 Namespace DevExpress.XtraLayout.Utils
     Public Enum LayoutVisibility
         Always

@@ -55,7 +55,67 @@ End Namespace
 Namespace DevExpress.XtraBars.Ribbon
     Public Class RibbonControl
         Inherits Control
-        Public ReadOnly Property Items As New List(Of BarItem)
+        Implements ISupportInitialize
+        Public ReadOnly Property Items As New Global.DevExpress.Utils.ItemList(Of BarItem)
+        Public ReadOnly Property Pages As New Global.DevExpress.Utils.ItemList(Of RibbonPage)
+        Public ReadOnly Property ExpandCollapseItem As New BarButtonItem
+        Public ReadOnly Property RepositoryItems As New Global.DevExpress.Utils.ItemList(Of Global.DevExpress.XtraEditors.Repository.RepositoryItem)
+        Public Property MaxItemId As Integer
+        Public Property SelectedPage As RibbonPage
+        Private Sub InitBegin() Implements ISupportInitialize.BeginInit
+        End Sub
+        Private Sub InitEnd() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>A page of a ribbon: its groups of item links.</summary>
+    Public Class RibbonPage
+        Inherits Component
+        Public Property Name As String
+        Public Property Text As String
+        Public ReadOnly Property Groups As New Global.DevExpress.Utils.ItemList(Of RibbonPageGroup)
+        Public ReadOnly Property ReduceOperations As New List(Of ReduceOperation)
+    End Class
+
+    Public Class RibbonPageGroup
+        Inherits Component
+        Public Property Name As String
+        Public Property Text As String
+        Public Property CaptionButtonVisible As Global.DevExpress.Utils.DefaultBoolean
+        Public ReadOnly Property ItemLinks As New BarItemLinkCollection
+        Public ReadOnly Property ImageOptions As New BarItemImageOptions
+    End Class
+
+    Public Class GalleryItemGroup
+        Public Property Caption As String
+        Public ReadOnly Property Items As New List(Of GalleryItem)
+    End Class
+
+    Public Class RibbonGallery
+        Public Property ColumnCount As Integer
+        Public Property ImageSize As Size
+        Public ReadOnly Property Groups As New Global.DevExpress.Utils.ItemList(Of GalleryItemGroup)
+    End Class
+
+    Public Enum ReduceOperationBehavior
+        [Single]
+        UntilAvailable
+    End Enum
+
+    Public Enum ReduceOperationType
+        LargeButtons
+        SmallButtonsWithText
+        ButtonGroups
+        Gallery
+        CollapseGroup
+    End Enum
+
+    Public Class ReduceOperation
+        Public Property Behavior As ReduceOperationBehavior
+        Public Property GroupName As String
+        Public Property ItemLinkIndex As Integer
+        Public Property ItemLinksCount As Integer
+        Public Property Operation As ReduceOperationType
     End Class
 
     Public Class GalleryItem
