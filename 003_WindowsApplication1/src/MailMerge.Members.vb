@@ -70,6 +70,18 @@ Public Module MailMergeMembers
     ' query encrypted, as it does for its own database.
     Public gscnnSQLConnection As String = ""
     Public gsMechineCode As String
+    ' The database is this program's Oracle (the stand-in), so the mail merge master sends its queries encrypted.
+    Public DbPANELTYPE As String = "ORACLE"
+    Public ReadOnly Property DbSERVERNAME As String
+        Get
+            Return gcDataString(0)
+        End Get
+    End Property
+    Public ReadOnly Property DbUSERNAME As String
+        Get
+            Return gcUserId
+        End Get
+    End Property
     ' A query's rows through the signed-in login (LD_DataTable); with no SQL Server connection the query came
     ' encrypted with its key, and is decrypted first.
     Public Function GetdtfromDatabasepathIncludeEnterAndQuotes(ByVal pcSql As String, ByVal pcConnection As String) As DataTable
@@ -87,3 +99,64 @@ Namespace Global.Shared
         End Function
     End Module
 End Namespace
+
+' The other program's names that FrmMailMergeMaster's load and save call: its panel type, its database login (this
+' program's signed-in login) and its data call, handing on to this program's own.
+Public NotInheritable Class modGeneral
+    Public Shared SqlRandomToken As String
+    Public Shared ReadOnly Property DbPANELTYPE As String
+        Get
+            Return MailMergeMembers.DbPANELTYPE
+        End Get
+    End Property
+    ' One client session edits a document type at a time here: no other holds the key.
+    Public Shared Function CheckConcurrency(ByVal pcKey As String, ByRef pcMessage As String) As Boolean
+        Return True
+    End Function
+    ' A query's rows through the signed-in login; on an Oracle panel the query came encrypted with its key.
+    Public Shared Function GetDataTable(ByVal pcSql As String, ByVal pcPanelType As String) As DataTable
+        If pcPanelType = "ORACLE" Then pcSql = CCMService.Common.CommonCryptoEngine.DecryptSql(pcSql, "<SQL_ENCRYPTION_KEY>")
+        Dim lcErr As String = ""
+        Return LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), lcErr)
+    End Function
+End Class
+
+Partial Public Class FrmMailMergeMaster
+    Friend WithEvents CmdSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grConMailingList As DevExpress.XtraGrid.GridControl
+    ' The password of the login (the client master's DBPassword is another, a single text).
+    Private ReadOnly Property DbPASSWORD As String()
+        Get
+            Return {gcUserPass}
+        End Get
+    End Property
+
+    ' The document types saved (MAILMERGELETTERS), listed after the load and after each save.
+    Private Sub LoadDocumentList()
+        grConMailingList.DataSource = modGeneral.GetDataTable(CCMService.Common.CommonCryptoEngine.EncryptSql(
+            "select lettername, subletter, letterdesc from mailmergeletters order by lettername, subletter", "<SQL_ENCRYPTION_KEY>"), DbPANELTYPE)
+    End Sub
+    Private Sub LoadDocumentTypes()
+        LoadDocumentList()
+    End Sub
+    ' The sub categories saved for the document type chosen.
+    Private Sub LoadSubLetterNames()
+        Dim loTable As New DataTable
+        Using loConn As New Oracle.ManagedDataAccess.Client.OracleConnection("Data Source = " & DbSERVERNAME & "; User Id = " & DbUSERNAME & "; Password = " & DbPASSWORD(0))
+            loConn.Open()
+            Dim loCmd = loConn.CreateCommand()
+            loCmd.CommandText = "select distinct subletter from mailmergeletters where upper(lettername) = :letter order by subletter"
+            loCmd.Parameters.Add(New Oracle.ManagedDataAccess.Client.OracleParameter("letter", CboLetterName.Text.Trim.ToUpper))
+            loTable.Load(loCmd.ExecuteReader())
+        End Using
+        cbosublettername.Properties.Items.Clear()
+        cbosublettername.Properties.Items.AddRange(loTable.Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
+    End Sub
+    ' A new entry: the sub category, description, letter and e-mail body emptied.
+    Private Sub ClearEntry()
+        cbosublettername.Text = ""
+        cTxtLetterDesc.Text = ""
+        templateRichEditControl.Text = ""
+        rchtxtEmailBody.Text = ""
+    End Sub
+End Class

@@ -20,6 +20,13 @@ Partial Public Class frmMenu
         mnuAccCategoryMaster.Enabled = True
     End Sub
 
+    Private Sub mnuMailMergeMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuMailMergeMaster.ItemClick
+        ' The item is not disabled, so repeated clicks call Show again on the one default
+        ' instance.
+        MainformDisplay()
+        FrmMailMergeMaster.MdiParent = Me
+        FrmMailMergeMaster.Show()
+    End Sub
     Private Sub mnuRptutiCIP_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptutiCIP.ItemClick
         Dim lfrmObj As New frmRptAll
         MainformDisplay()

@@ -1048,7 +1048,38 @@ Namespace DevExpress.XtraRichEdit
         Public Sub LoadDocument(path As String)
             If path.EndsWith(".rtf", StringComparison.OrdinalIgnoreCase) Then LoadFile(path) Else Text = IO.File.ReadAllText(path)
         End Sub
+        Public Event CustomizeMergeFields As CustomizeMergeFieldsEventHandler
+        ''' <summary>Writes the document to a stream: RTF for the Word formats, an HTML page, or plain text.</summary>
+        Public Sub SaveDocument(stream As IO.Stream, format As DocumentFormat)
+            Dim t As String = Text
+            Select Case format
+                Case DocumentFormat.Rtf, DocumentFormat.Doc, DocumentFormat.OpenXml : t = Rtf
+                Case DocumentFormat.Html : t = "<html><body>" & System.Net.WebUtility.HtmlEncode(Text).Replace(vbLf, "<br>") & "</body></html>"
+            End Select
+            Dim b = System.Text.Encoding.UTF8.GetBytes(t)
+            stream.Write(b, 0, b.Length)
+        End Sub
+        Public Sub LoadDocument(stream As IO.Stream, format As DocumentFormat)
+            Dim t = New IO.StreamReader(stream, System.Text.Encoding.UTF8).ReadToEnd()
+            Select Case format
+                Case DocumentFormat.Rtf, DocumentFormat.Doc, DocumentFormat.OpenXml : Rtf = t
+                Case DocumentFormat.Html : HtmlText = t.Replace("<br>", vbLf)
+                Case Else : Text = t
+            End Select
+        End Sub
     End Class
+
+    Public Class MergeFieldName
+        Public Property Name As String
+        Public Property DisplayName As String
+    End Class
+
+    Public Class CustomizeMergeFieldsEventArgs
+        Inherits EventArgs
+        Public Property MergeFieldsNames As MergeFieldName()
+    End Class
+
+    Public Delegate Sub CustomizeMergeFieldsEventHandler(sender As Object, e As CustomizeMergeFieldsEventArgs)
 End Namespace
 
 Namespace DevExpress.XtraRichEdit.UI
