@@ -62,6 +62,16 @@ Partial Public Class frmMenu
         lcCCMRpt.pnMenuIndex = 26
         lcCCMRpt.Show()
     End Sub
+    Private Sub mnuRptRENRIZALet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuRptRENRIZALet.ItemClick
+        frmComRptLet.MdiParent = Me
+        frmComRptLet.pnMenuIndex = 17
+        mnuEvlaliaWelcome.Enabled = False
+        mnuaddmodifylet.Enabled = False
+        mnumodificationLet.Enabled = False
+        mnuRptRENRIZALet.Enabled = False
+        frmComRptLet.Show()
+    End Sub
+
     Private Sub mnuExtraChargeMast_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuExtraChargeMast.ItemClick
         MainformDisplay()
         ' This flag is module level and shared with other callers. It is cleared so the menu path
@@ -96,6 +106,22 @@ Partial Public Class frmMenu
         frmCheckUpdates.MdiParent = Me
         frmCheckUpdates.Show()
         mnucheckupdates.Enabled = False
+    End Sub
+
+    Private Sub mnuaddmodifylet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuaddmodifylet.ItemClick
+        ' frmComRptLet is one shared default instance behind the four letter items, so all four
+        ' are disabled together. Otherwise a second item could overwrite pnMenuIndex on the form
+        ' already open.
+        frmComRptLet.MdiParent = Me
+
+        ' pnMenuIndex is assigned before Show. It is 16 here and 17 in mnuRptRENRIZALet, both on the
+        ' same form instance.
+        frmComRptLet.pnMenuIndex = 16
+        mnuEvlaliaWelcome.Enabled = False
+        mnuaddmodifylet.Enabled = False
+        mnumodificationLet.Enabled = False
+        mnuRptRENRIZALet.Enabled = False
+        frmComRptLet.Show()
     End Sub
 
     Private Sub mnuSMSSetting_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSMSSetting.ItemClick

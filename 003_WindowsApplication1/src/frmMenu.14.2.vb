@@ -391,6 +391,19 @@ Partial Public Class frmMenu
         mnuutiUserlevelVerify.Enabled = False
     End Sub
 
+    Private Sub mnurptPCRModifyLet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptPCRModifyLet.ItemClick
+
+        ' pnMenuIndex is set on the default instance before it is shown. The related menu items
+        ' are disabled first, so none of them can be used while the form opens.
+        frmComRptLet.MdiParent = Me
+        frmComRptLet.pnMenuIndex = 22
+        mnuEvlaliaWelcome.Enabled = False
+        mnuaddmodifylet.Enabled = False
+        mnumodificationLet.Enabled = False
+        mnurptPCRModifyLet.Enabled = False
+        frmComRptLet.Show()
+    End Sub
+
     Private Sub mnuDalvezoSeriesBlock_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoSeriesBlock.ItemClick
         MainformDisplay()
         frmDalvezoBlockSeries.MdiParent = Me

@@ -371,6 +371,16 @@ Partial Public Class frmMenu
         mnuDalvezoBulkSearch.Enabled = False
     End Sub
 
+    Private Sub mnurptPCRRejectLet_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnurptPCRRejectLet.ItemClick
+        frmComRptLet.MdiParent = Me
+        frmComRptLet.pnMenuIndex = 23
+        mnuEvlaliaWelcome.Enabled = False
+        mnuaddmodifylet.Enabled = False
+        mnumodificationLet.Enabled = False
+        mnurptPCRModifyLet.Enabled = False
+        frmComRptLet.Show()
+    End Sub
+
     Private Sub mnuPcrScanUpdate_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuPcrScanUpdate.ItemClick
         frmPcrDirectTransfer.MdiParent = Me
         frmPcrDirectTransfer.Show()

@@ -282,6 +282,30 @@ Partial Public Class frmMenu
         frmcomrpt.Show()
     End Sub
 
+    Private Sub mnuNORBENOWelcomeOnlineOffline_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+
+        frmComRptLet.MdiParent = Me
+        frmComRptLet.pnMenuIndex = 13
+        mnuEvlaliaWelcome.Enabled = False
+        mnuaddmodifylet.Enabled = False
+        mnumodificationLet.Enabled = False
+        mnuRptRENRIZALet.Enabled = False
+        frmComRptLet.Show()
+    End Sub
+
+    Private Sub mnuEvlaliaWelcome_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuEvlaliaWelcome.ItemClick
+        ' All four letter entries share the default frmComRptLet instance and set its pnMenuIndex,
+        ' so they are disabled together. Otherwise another entry could change the index of the
+        ' open letter form.
+        frmComRptLet.MdiParent = Me
+        mnuEvlaliaWelcome.Enabled = False
+        mnuaddmodifylet.Enabled = False
+        mnumodificationLet.Enabled = False
+        mnuRptRENRIZALet.Enabled = False
+        frmComRptLet.pnMenuIndex = 14
+        frmComRptLet.Show()
+    End Sub
+
     Private Sub mnulabel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnulabel.ItemClick
         Dim prole As String = "Masterlabel"
         ' pchoice is passed to Checkrole; most callers here pass an empty string.
