@@ -52,6 +52,12 @@ Namespace DevExpress.XtraEditors.Controls
         HideTextEditor
     End Enum
 
+    ''' <summary>How a progress bar draws its filled part: solid, or in blocks.</summary>
+    Public Enum ProgressViewStyle
+        Solid
+        Broken
+    End Enum
+
     Public Enum PictureStoreMode
         [Default]
         [Object]

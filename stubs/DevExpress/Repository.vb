@@ -688,6 +688,9 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property Maximum As Integer = 100
         Public Property [Step] As Integer = 10
         Public Property ShowTitle As Boolean
+        Public Property StartColor As System.Drawing.Color
+        Public Property EndColor As System.Drawing.Color
+        Public Property ProgressViewStyle As ProgressViewStyle
     End Class
 
     Public Class RepositoryItemMarqueeProgressBar

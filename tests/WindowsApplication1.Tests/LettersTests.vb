@@ -73,4 +73,24 @@ Public Class LettersTests
             Assert.True(Item(menu, itemName).Enabled)
         End Using
     End Sub
+
+    ''' <summary>The process status window (which the letter and mail merge jobs show while they work) shows the program's
+    ''' record counters with their shares on each tick, and closes once every record is over.</summary>
+    <Fact>
+    Public Sub ProcessStatusShowsTheCountersAndClosesWhenAllRecordsAreOver()
+        Dim counters = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule")
+        counters.GetField("gnTotalRec").SetValue(Nothing, 8)
+        counters.GetField("gnRecOver").SetValue(Nothing, 4)
+        counters.GetField("gnErrorRec").SetValue(Nothing, 1)
+        Using status As New WindowsApplication1.frmProcessStatus()
+            LoginTests.Answering(Sub() status.Show())
+            Dim tick = GetType(WindowsApplication1.frmProcessStatus).GetMethod("tmProcess_Tick", Hidden)
+            tick.Invoke(status, {status, EventArgs.Empty})
+            Assert.Equal({"8", "4", "50", "3", "37.5", "1", "12.5"}, {"ctxtTotalRec", "ctxtRecOver", "ctxtPercComple", "ctxtCorrectRec", "ctxtPercCorrect", "ctxtErrorRec", "ctxtPercError"}.Select(Function(n) CType(Member(status, n), Control).Text))
+            Assert.True(status.Visible)
+            counters.GetField("gnRecOver").SetValue(Nothing, 8)
+            tick.Invoke(status, {status, EventArgs.Empty})
+            Assert.False(status.Visible)
+        End Using
+    End Sub
 End Class
