@@ -1312,6 +1312,30 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
+    ''' <summary>An editor of a colour: its button opens the colour window, and the colour chosen becomes its EditValue.</summary>
+    Public Class ColorPickEdit
+        Inherits ButtonEdit
+
+        Public Sub New()
+            MyBase.EditValue = System.Drawing.Color.Empty
+        End Sub
+
+        Public Property Color As System.Drawing.Color
+            Get
+                Return If(TypeOf EditValue Is System.Drawing.Color, DirectCast(EditValue, System.Drawing.Color), System.Drawing.Color.Empty)
+            End Get
+            Set(value As System.Drawing.Color)
+                EditValue = value
+            End Set
+        End Property
+
+        Private Sub PickColor(sender As Object, e As ButtonPressedEventArgs) Handles Me.ButtonClick
+            Using dialog As New ColorDialog With {.Color = Color}
+                If dialog.ShowDialog(Me) = DialogResult.OK Then EditValue = dialog.Color
+            End Using
+        End Sub
+    End Class
+
     ''' <summary>A group of radio buttons from Properties.Items; EditValue is the chosen item's value.</summary>
     Public Class RadioGroup
         Inherits BaseEdit

@@ -93,4 +93,23 @@ Public Class LettersTests
             Assert.False(status.Visible)
         End Using
     End Sub
+
+    ''' <summary>The report and letter list (frmViewReport) shows the letters with their shortcut keys; a double click on
+    ''' a letter opens the letters screen for it (the bank modification letter: its title) and closes the list.</summary>
+    <Fact>
+    Public Sub ViewReportListsTheLettersAndOpensTheOneDoubleClicked()
+        Using menu = LoggedInMenu()
+            Dim list As New WindowsApplication1.frmViewReport With {.MdiParent = menu}
+            Assert.Empty(LoginTests.Answering(Sub() list.Show()))
+            Dim letters = CType(Member(list, "grvwLetter"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal({"Client Welcome Letter", "Modification Letter for Bank Details"}, Enumerable.Range(0, letters.RowCount).Select(Function(r) CStr(letters.GetRowCellValue(r, "Letter Name"))))
+            Dim reports = CType(Member(list, "grvwReport"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal("Transmitted Client List", reports.GetRowCellValue(0, "Report Name"))
+            letters.FocusedRowHandle = 1
+            Assert.Empty(LoginTests.Answering(Sub() GetType(WindowsApplication1.frmViewReport).GetMethod("grvwLetter_DoubleClick", Hidden).Invoke(list, {letters, EventArgs.Empty})))
+            Application.DoEvents()
+            Assert.Equal("A/c Close Letter Pending", menu.MdiChildren.OfType(Of WindowsApplication1.frmComRptLet)().Single().Text)
+            Assert.True(list.IsDisposed)
+        End Using
+    End Sub
 End Class
