@@ -34,9 +34,8 @@ Partial Public Class frmComRptLet
     ''' list, Send Output, is filled by lesendoutputfill), so they fill nothing.</summary>
     Private Sub comboboxFill()
     End Sub
-    Private Function Fill_Cmbaccgrp() As Boolean
-        Return True
-    End Function
+    Private Sub Fill_Cmbaccgrp()
+    End Sub
 
     ''' <summary>The other program's query names for New's Send Output list; no file holds their text.</summary>
     Private NotInheritable Class DBQUERY
