@@ -7,14 +7,6 @@ Imports Xunit
 Public Class CddCkycTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
-    Private Shared Function Member(Of T)(screen As Form, name As String) As T
-        Return CType(OtherMastersTests.Member(screen, name), T)
-    End Function
-
-    Private Shared Function Press(screen As Form, button As String, Optional file As String = Nothing) As List(Of String)
-        Return OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, button).PerformClick(), file:=file)
-    End Function
-
     ''' <summary>
     ''' CDD Document Master through its toolbar: add two documents, find the first with Browse and change its
     ''' description, delete the second (sp_CDDDocumentMaster); Exit gives the menu item back.
@@ -36,9 +28,9 @@ Public Class CddCkycTests
             Assert.Equal({"DRIVING LICENCE", "VOTER ID"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
 
             Assert.Equal({"Browse : CDD Document Master Details"}, OtherMastersTests.Click(screen, "Browse", pick:="VOTER"))
-            Assert.Equal("VOTER ID", Member(Of Control)(screen, "ctxtDocDesc").Text)
+            Assert.Equal("VOTER ID", OtherMastersTests.Member(Of Control)(screen, "ctxtDocDesc").Text)
             OtherMastersTests.Click(screen, "Edit")
-            Assert.False(Member(Of Control)(screen, "ctxtDocCode").Enabled)
+            Assert.False(OtherMastersTests.Member(Of Control)(screen, "ctxtDocCode").Enabled)
             OtherMastersTests.Type(screen, "ctxtDocDesc", "ELECTION CARD")
             Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, OtherMastersTests.Click(screen, "Save"))
             Assert.Equal("ELECTION CARD", CStr(OtherMastersTests.Rows("select cdocdesc from tblclcdddocmast where cdoccode = :a", "VOTER").Rows(0)(0)))
@@ -68,7 +60,7 @@ Public Class CddCkycTests
                 OtherMastersTests.Type(screen, "ctxtDocDesc", "NREGA JOB CARD")
                 Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, OtherMastersTests.Click(screen, "Save"))
                 Assert.Equal({"Browse : CDD Document Master Details"}, OtherMastersTests.Click(screen, "Browse", pick:="NREGA"))
-                Assert.Equal("NREGA JOB CARD", Member(Of Control)(screen, "ctxtDocDesc").Text)
+                Assert.Equal("NREGA JOB CARD", OtherMastersTests.Member(Of Control)(screen, "ctxtDocDesc").Text)
                 Assert.Equal({"Do You Want To Delete", "Master Details Deleted Successfully"}, OtherMastersTests.Click(screen, "Delete"))
                 Assert.Equal(0, OtherMastersTests.Rows("select 1 from tblclcdddocmast where cdoccode = 'NREGA'").Rows.Count)
             Finally
@@ -106,18 +98,18 @@ Public Class CddCkycTests
         Dim screen = opened.Screen
         Try
             Assert.Empty(shown)
-            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwConsent")
+            Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwConsent")
             Dim row = Function(caption As String) Enumerable.Range(0, grid.RowCount).Single(Function(r) CStr(grid.GetRowCellValue(r, "Field Name")) = caption)
             Assert.True(grid.IsRowSelected(row("Mobile")))
             Assert.False(grid.IsRowSelected(row("Gender")))
             grid.UnselectRow(row("Mobile"))
             grid.SelectRow(row("Gender"))
-            Assert.Equal({"Do You Want to Save", "Consent Setting Save Successfully"}, Press(screen, "btnSave"))
+            Assert.Equal({"Do You Want to Save", "Consent Setting Save Successfully"}, OtherMastersTests.Press(screen, "btnSave"))
             Dim stored = OtherMastersTests.Rows("select ccolumname || cconsent from tblckycconsent where ccolumname in (:a, :b, :c) order by 1", "MOBILE", "GENDER", "EMAILID")
             Assert.Equal({"EMAILIDY", "GENDERY", "MOBILEN"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
             Assert.True(grid.IsRowSelected(row("Gender")))
             Assert.False(grid.IsRowSelected(row("Mobile")))
-            Assert.Equal({"Do You Want To Exit"}, Press(screen, "btnExit"))
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Press(screen, "btnExit"))
             Assert.True(opened.Button.Enabled)
         Finally
             OtherMastersTests.Rows("update tblckycconsent set cconsent = case ccolumname when :a then 'Y' else 'N' end where ccolumname in (:b, :c)", "MOBILE", "MOBILE", "GENDER")
@@ -126,7 +118,7 @@ Public Class CddCkycTests
     End Sub
     ''' <summary>Raises the editor's Validating, as leaving it after choosing a value does (the popup opened first, as the user opens it).</summary>
     Private Shared Function Choose(screen As Form, editor As String, value As Object, Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
-        Dim box = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, editor)
+        Dim box = OtherMastersTests.Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, editor)
         box.ShowPopup()
         box.ClosePopup()
         box.EditValue = value
@@ -148,12 +140,12 @@ Public Class CddCkycTests
             Assert.Empty(shown)
             OtherMastersTests.Type(screen, "cTxtPANNo", "AAAPC1551A")
             OtherMastersTests.Click(screen, "Refresh")
-            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
+            Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
             Dim listed = Function(column As String) Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, column))).ToArray()
             Assert.Equal({"CD1551:AAAPC1551A", "CD1552:AAAPC1551A", "CD1552:AAAPC1552B", "CD1553:AAAPC1552B"},
                          Enumerable.Range(0, grid.RowCount).Select(Function(r) grid.GetRowCellValue(r, "ClientCode") & ":" & grid.GetRowCellValue(r, "PanNo")).OrderBy(Function(x) x).ToArray())
             OtherMastersTests.Click(screen, "Edit")
-            Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkselectall").Checked = True
+            OtherMastersTests.Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkselectall").Checked = True
             Assert.Empty(Choose(screen, "LeRiskType", "CDDHIGH"))
             Assert.Empty(Choose(screen, "LePEP", "Y"))
             Assert.All(listed("RiskType"), Sub(v) Assert.Equal("CDDHIGH", v))
@@ -189,10 +181,10 @@ Public Class CddCkycTests
             OtherMastersTests.Rows("update tblclcdddetails set crisktype = :a where ncommonclientnumber = :b", "CDDHIGH", 1554)
             OtherMastersTests.Type(screen, "cTxtPANNo", "AAAPC1554D")
             OtherMastersTests.Click(screen, "Refresh")
-            Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
+            Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
             Assert.Equal(1, grid.RowCount)
             Assert.Equal({"Please select the client "}, Choose(screen, "LeRiskType", "CDDLOW"))
-            Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkselectall").Checked = True
+            OtherMastersTests.Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkselectall").Checked = True
             Assert.Equal({"Risk Level You have Selcted is lesser than Current , Do you want to change"}, Choose(screen, "LeRiskType", "CDDLOW", DialogResult.No))
             Assert.Equal("CDDHIGH", CStr(grid.GetRowCellValue(0, "RiskType")))
             Choose(screen, "LeRiskType", "CDDLOW")
@@ -221,25 +213,25 @@ Public Class CddCkycTests
                 "cclientcode|cconstitutiontype|nacctholdertype|nckycrefno|capplicantprefix|capplicantfirstname|capplicantlastname|capplicantname|cfatherspouseflag|cfatherspousename|cmothername|cgender|cmaritalstatus|cnationality|ddateofbirth|cresidentialstatus|cpermanentaddress1|cpermanentaddress2|cpermanentcity|cpermanentstate|cpermanentcountry|cpermanentpin|ccorrespondenceaddcountry|nmobile|cemailid",
                 "CK1555|01|1|50015500000001|MRS|ASHA|RAO|ASHA RAO|01|RAMESH RAO|SITA RAO|F|01|IN|1985-03-01|01|14 LAKE ROAD|ANDHERI|MUMBAI|MH|IN|400053|IN|9800009999|asha.rao@localhost"})
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
-                shown = Press(screen, "btnImport", file)
+                shown = OtherMastersTests.Press(screen, "btnImport", file)
                 Assert.Equal({"Do You Want To Import File", "1 CKYC Record(s) Imported"}, shown.Where(Function(m) m.Trim() <> ""))
-                Dim main = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwCKYC")
+                Dim main = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwCKYC")
                 Assert.Equal(1, main.RowCount)
                 Dim differences = Function(view As String)
-                                      Dim g = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, view)
+                                      Dim g = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, view)
                                       Return Enumerable.Range(0, g.RowCount).Select(Function(r) String.Join(":", {"CCLIENTCODE", "CFIELDNAME", "CCCMDATA", "CCKYCDATA"}.Select(Function(c) CStr(g.GetRowCellValue(r, c))))).ToArray()
                                   End Function
                 Assert.Equal({"CK1555:PERMANENTADDRESS1:12 LAKE ROAD:14 LAKE ROAD"}, differences("GrvwDataWithoutConcent"))
                 Assert.Equal({"CK1555:MOBILE:9800001555:9800009999"}, differences("GrvwDataWithConcent"))
-                Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrvwDataWithConcent").SelectRow(0)
-                Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkTransmittoCDSL").Checked = True
-                Assert.Equal({"Do You Want To Save", "2 Correction(s) Saved"}, Press(screen, "btnSave"))
+                OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrvwDataWithConcent").SelectRow(0)
+                OtherMastersTests.Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkTransmittoCDSL").Checked = True
+                Assert.Equal({"Do You Want To Save", "2 Correction(s) Saved"}, OtherMastersTests.Press(screen, "btnSave"))
             End Using
             Dim kept = Function() OtherMastersTests.Rows("select cfieldname || ':' || cccmdata || ':' || cckycdata || ':' || ccdslupdateflag || ':' || (dldtransmit is not null) || ':' || (dcdsltransmit is not null) from tblckycreconcile where cckycfilename = :a order by 1", "ckycresponse1555.txt").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
             Assert.Equal({"MOBILE:9800001555:9800009999:Y:false:false", "PERMANENTADDRESS1:12 LAKE ROAD:14 LAKE ROAD:Y:false:false"}, kept())
-            Assert.Equal({"Updated Sucessfully to LD And CDSL"}, Press(screen, "btnTransmit"))
+            Assert.Equal({"Updated Sucessfully to LD And CDSL"}, OtherMastersTests.Press(screen, "btnTransmit"))
             Assert.Equal({"MOBILE:9800001555:9800009999:Y:true:true", "PERMANENTADDRESS1:12 LAKE ROAD:14 LAKE ROAD:Y:true:true"}, kept())
-            Assert.Equal({"Do You Want To Exit"}, Press(screen, "btnExit"))
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Press(screen, "btnExit"))
         Finally
             IO.File.Delete(file)
             OtherMastersTests.Leave(opened)
