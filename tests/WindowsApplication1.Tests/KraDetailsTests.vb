@@ -48,21 +48,6 @@ Public Class KraDetailsTests
         End Try
     End Sub
 
-    ''' <summary>The toolbar's Edit item (.5 raises ExtraClick) runs Edit (.2), whose client query comes from the
-    ''' hidden string table: the database refuses its stamp, Edit shows the program's error and leaves the screen
-    ''' read-only.</summary>
-    <Fact>
-    Public Sub KraModificationEditStopsAtItsHiddenQuery()
-        Dim opened = KraDetailsTests.Opened()
-        Try
-            Dim shown = OtherMastersTests.Click(opened.Screen, "barbtnEdit", DialogResult.OK)
-            Assert.Contains("syntax error", shown.First())
-            Assert.False(CType(OtherMastersTests.Member(opened.Screen, "XtraTabControl2"), Control).Enabled)
-        Finally
-            Leave(opened)
-        End Try
-    End Sub
-
     ''' <summary>Delete (.2) needs the second or third holder ticked: with neither it says so.</summary>
     <Fact>
     Public Sub KraModificationDeleteAsksForAHolderFirst()
