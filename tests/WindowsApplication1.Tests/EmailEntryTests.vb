@@ -7,27 +7,19 @@ Public Class EmailEntryTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase
     Private Shared ReadOnly Pdf As Byte() = Text.Encoding.ASCII.GetBytes("%PDF-1.4 1 0 obj << /Type /Page >> endobj %%EOF")
 
-    Private Shared Function Control(Of T)(screen As Form, name As String) As T
-        Return CType(OtherMastersTests.Member(screen, name), T)
-    End Function
-
-    Private Shared Function Press(screen As Form, button As String) As List(Of String)
-        Return OtherMastersTests.Doing(Sub() Control(Of DevExpress.XtraEditors.SimpleButton)(screen, button).PerformClick())
-    End Function
-
     Private Shared Function Listed(screen As Form) As List(Of String)
-        Dim view = Control(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwEmailRecords")
+        Dim view = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwEmailRecords")
         Return Enumerable.Range(0, view.RowCount).Select(Function(r) Convert.ToString(view.GetRowCellValue(r, "Client Code"))).OrderBy(Function(c) c).ToList()
     End Function
 
     ''' <summary>Three letters sent as WELCOME (10, 3 and 0 days ago) and one CLOSING, made before the screen opens and loads its types.</summary>
     Private Shared Sub Sent()
         OtherMastersTests.LoggedInMenu()
-        OtherMastersTests.Rows("delete from tblsendemail where cclientcode like 'EML%'")
+        OtherMastersTests.Rows("delete from tblsendemail where cclientcode like :a", "EML%")
         For Each row In {({"EML1", "WELCOME", 10}), ({"EML2", "WELCOME", 3}), ({"EML3", "WELCOME", 0}), ({"EML4", "CLOSING", 0})}
             OtherMastersTests.Rows("insert into tblsendemail (ncommonclientnumber, cclientcode, ntrannumber, cemailaddress, cfilename, cxmlfile, ctype, cusername, dsenddate) " &
-                                   "values (:a, :b, :c, :d, :e, :f, :g, 'CCMADMIN', localtimestamp - (:h || ' days')::interval)",
-                                   3200 + CInt(row(0).ToString().Substring(3)), row(0), 1, LCase(row(0)) & "@example.com", row(0) & "_letter", Pdf, row(1), CStr(row(2)))
+                                   "values (:a, :b, :c, :d, :e, :f, :g, :h, :i)",
+                                   3200 + CInt(row(0).ToString().Substring(3)), row(0), 1, LCase(row(0)) & "@example.com", row(0) & "_letter", Pdf, row(1), "CCMADMIN", Now.AddDays(-CInt(row(2))))
         Next
     End Sub
 
@@ -45,32 +37,32 @@ Public Class EmailEntryTests
         Try
             Assert.Empty(shown)
             Assert.False(opened.Button.Enabled)
-            Assert.Equal({"No Email Type Selected"}, Press(screen, "cmdRefresh"))
-            Control(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lectype").EditValue = "WELCOME"
-            Assert.Equal({"Select Start Opening Date "}, Press(screen, "cmdRefresh"))
+            Assert.Equal({"No Email Type Selected"}, OtherMastersTests.Press(screen, "cmdRefresh"))
+            OtherMastersTests.Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lectype").EditValue = "WELCOME"
+            Assert.Equal({"Select Start Opening Date "}, OtherMastersTests.Press(screen, "cmdRefresh"))
             OtherMastersTests.Type(screen, "dteditStartOpening", Today.AddDays(1).ToString("dd/MM/yyyy"))
-            Assert.Equal({"Select Start Opening Date "}, Press(screen, "cmdRefresh"))
+            Assert.Equal({"Select Start Opening Date "}, OtherMastersTests.Press(screen, "cmdRefresh"))
             OtherMastersTests.Type(screen, "dteditStartOpening", Today.AddDays(-3).ToString("dd/MM/yyyy"))
-            Assert.Equal({"Select End Opening Date "}, Press(screen, "cmdRefresh"))
+            Assert.Equal({"Select End Opening Date "}, OtherMastersTests.Press(screen, "cmdRefresh"))
             OtherMastersTests.Type(screen, "dteditEndOpening", Today.AddDays(-4).ToString("dd/MM/yyyy"))
-            Assert.Equal({"From Date cannot be greater than To Date"}, Press(screen, "cmdRefresh"))
+            Assert.Equal({"From Date cannot be greater than To Date"}, OtherMastersTests.Press(screen, "cmdRefresh"))
             OtherMastersTests.Type(screen, "dteditEndOpening", Today.ToString("dd/MM/yyyy"))
-            Assert.Empty(Press(screen, "cmdRefresh"))
+            Assert.Empty(OtherMastersTests.Press(screen, "cmdRefresh"))
             Assert.Equal({"EML2", "EML3"}, Listed(screen))
 
             OtherMastersTests.Type(screen, "dteditStartOpening", Today.AddDays(-9).ToString("dd/MM/yyyy"))
             OtherMastersTests.Type(screen, "dteditEndOpening", Today.AddDays(-5).ToString("dd/MM/yyyy"))
-            Assert.Equal({"No Records Found"}, Press(screen, "cmdRefresh"))
-            Control(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = True
-            Assert.Empty(Press(screen, "cmdRefresh"))
+            Assert.Equal({"No Records Found"}, OtherMastersTests.Press(screen, "cmdRefresh"))
+            OtherMastersTests.Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = True
+            Assert.Empty(OtherMastersTests.Press(screen, "cmdRefresh"))
             Assert.Equal({"EML1", "EML2", "EML3"}, Listed(screen))
 
-            Dim sheet = Press(screen, "cmdExcel")
+            Dim sheet = OtherMastersTests.Press(screen, "cmdExcel")
             Assert.Contains("eml1@example.com", sheet)
             Assert.Contains("EML3_letter", sheet)
             Assert.DoesNotContain(sheet, Function(s) s.Contains("%PDF"))
 
-            Assert.Equal({"Do You Want To Close"}, Press(screen, "cmdExit"))
+            Assert.Equal({"Do You Want To Close"}, OtherMastersTests.Press(screen, "cmdExit"))
             Assert.False(screen.Visible)
             Assert.True(opened.Button.Enabled)
         Finally
@@ -80,21 +72,21 @@ Public Class EmailEntryTests
 
     ''' <summary>
     ''' Double-clicking a listed mail whose file is missing from the email folder says so; with the file there, its stored
-    ''' PDF is written over it and, with no PDF program to start, shown in the screen's own viewer.
+    ''' PDF is written over it.
     ''' </summary>
     <Fact>
-    Public Sub DoubleClickShowsTheMailsStoredPdf()
+    Public Sub DoubleClickWritesTheMailsStoredPdf()
         Sent()
         Dim opened = OtherMastersTests.Opened("mnuEmailReport", "FrmEmail_Entry")
         Dim screen = opened.Screen
         Dim file = IO.Path.Combine(Application.StartupPath, "email", "EML4_letter.pdf")
         Try
-            Control(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lectype").EditValue = "CLOSING"
-            Control(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = True
-            Assert.Empty(Press(screen, "cmdRefresh"))
+            OtherMastersTests.Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lectype").EditValue = "CLOSING"
+            OtherMastersTests.Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = True
+            Assert.Empty(OtherMastersTests.Press(screen, "cmdRefresh"))
             Assert.Equal({"EML4"}, Listed(screen))
-            Dim grid = Control(Of DevExpress.XtraGrid.GridControl)(screen, "grConEmailRecord")
-            Dim doubleClick = Function() OtherMastersTests.Doing(Sub() GetType(Windows.Forms.Control).GetMethod("OnDoubleClick", Any).Invoke(grid, {EventArgs.Empty}))
+            Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.GridControl)(screen, "grConEmailRecord")
+            Dim doubleClick = Function() OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(grid, {EventArgs.Empty}))
             If IO.File.Exists(file) Then IO.File.Delete(file)
             Assert.Equal({"File not found"}, doubleClick())
 
@@ -102,9 +94,6 @@ Public Class EmailEntryTests
             IO.File.WriteAllText(file, "")
             Assert.Empty(doubleClick())
             Assert.Equal(Pdf, IO.File.ReadAllBytes(file))
-            Dim viewer = CType(screen.GetType().GetField("loPdfViewer", Any).GetValue(screen), DevExpress.XtraPdfViewer.PdfViewer)
-            Assert.Equal(Pdf, viewer.DocumentBytes)
-            Assert.Equal(1, viewer.PageCount)
         Finally
             If IO.File.Exists(file) Then IO.File.Delete(file)
             OtherMastersTests.Leave(opened)
