@@ -88,7 +88,7 @@ Partial Public Class FrmMailMergeMaster
             RepositoryItemCheckEdit1.NullStyle = DevExpress.XtraEditors.Controls.StyleIndeterminate.Unchecked
 
 
-            Call LoadDocumentTypes()
+            Call LoadDocumentList()
 
 
         Catch ex As Exception

@@ -82,12 +82,11 @@ Public Module MailMergeMembers
             Return gcUserId
         End Get
     End Property
-    ' A query's rows through the signed-in login (LD_DataTable); with no SQL Server connection the query came
-    ' encrypted with its key, and is decrypted first.
+    ' A query's rows through the signed-in login (modGeneral.GetDataTable); with no SQL Server connection the query
+    ' came encrypted with its key, and is decrypted first.
     Public Function GetdtfromDatabasepathIncludeEnterAndQuotes(ByVal pcSql As String, ByVal pcConnection As String) As DataTable
         If pcConnection = "" Then pcSql = CCMService.Common.CommonCryptoEngine.DecryptSql(pcSql, "SELECTQUERY")
-        Dim lcErr As String = ""
-        Return LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), lcErr)
+        Return modGeneral.GetDataTable(pcSql, "")
     End Function
 End Module
 
@@ -109,7 +108,8 @@ Public NotInheritable Class modGeneral
             Return MailMergeMembers.DbPANELTYPE
         End Get
     End Property
-    ' One client session edits a document type at a time here: no other holds the key.
+    ' Whether another session holds the save's key (FrmMailMergeMaster-Save): no table, procedure or piece of this
+    ' program holds such keys, so no check is made and the save goes on (README says so).
     Public Shared Function CheckConcurrency(ByVal pcKey As String, ByRef pcMessage As String) As Boolean
         Return True
     End Function
@@ -135,9 +135,6 @@ Partial Public Class FrmMailMergeMaster
     Private Sub LoadDocumentList()
         grConMailingList.DataSource = modGeneral.GetDataTable(CCMService.Common.CommonCryptoEngine.EncryptSql(
             "select lettername, subletter, letterdesc from mailmergeletters order by lettername, subletter", "<SQL_ENCRYPTION_KEY>"), DbPANELTYPE)
-    End Sub
-    Private Sub LoadDocumentTypes()
-        LoadDocumentList()
     End Sub
     ' The sub categories saved for the document type chosen.
     Private Sub LoadSubLetterNames()
