@@ -206,21 +206,21 @@ Partial Public Class FrmKRADetails
 
     ' The Load's builders of the generated "KRA Details" tabs: each puts a text field in the tab's layout; no file gives
     ' the fields' captions or names.
-    Private Sub AddSampleTextEdit(lc As DevExpress.XtraLayout.LayoutControl, tabName As String, n As Integer)
+    Private Sub AddSampleTextEdit(lc As DevExpress.XtraLayout.LayoutControl, tabName As String)
         lc.Root.AddItem("", New DevExpress.XtraEditors.TextEdit())
     End Sub
-    Private ReadOnly CreateSampleTextEditControlClient As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 0)
-    Private ReadOnly CreateSampleTextEditControlClient1 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 1)
-    Private ReadOnly CreateSampleTextEditControlClient2 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 2)
-    Private ReadOnly CreateSampleTextEditControlClient3 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 3)
-    Private ReadOnly CreateSampleTextEditControlClient4 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 4)
-    Private ReadOnly CreateSampleTextEditControlClient5 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 5)
-    Private ReadOnly CreateSampleTextEditControlClient6 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 6)
-    Private ReadOnly CreateSampleTextEditControlClient7 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 7)
-    Private ReadOnly CreateSampleTextEditControlClient8 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 8)
-    Private ReadOnly CreateSampleTextEditControlClient9 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 9)
-    Private ReadOnly CreateSampleTextEditControlClient10 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 10)
-    Private ReadOnly CreateSampleTextEditControlClient11 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = Sub(lc, tabName) AddSampleTextEdit(lc, tabName, 11)
+    Private ReadOnly CreateSampleTextEditControlClient As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient1 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient2 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient3 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient4 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient5 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient6 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient7 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient8 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient9 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient10 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
+    Private ReadOnly CreateSampleTextEditControlClient11 As Action(Of DevExpress.XtraLayout.LayoutControl, String) = AddressOf AddSampleTextEdit
 
     ' The KRA grid is the director grid that setkragrid (.15) loads.
     Private Sub ShowKRAGrid(clientNo As String)
