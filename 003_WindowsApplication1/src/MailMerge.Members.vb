@@ -133,8 +133,7 @@ Partial Public Class FrmMailMergeMaster
 
     ' The document types saved (MAILMERGELETTERS), listed after the load and after each save.
     Private Sub LoadDocumentList()
-        grConMailingList.DataSource = modGeneral.GetDataTable(CCMService.Common.CommonCryptoEngine.EncryptSql(
-            "select lettername, subletter, letterdesc from mailmergeletters order by lettername, subletter", "<SQL_ENCRYPTION_KEY>"), DbPANELTYPE)
+        grConMailingList.DataSource = modGeneral.GetDataTable("select lettername, subletter, letterdesc from mailmergeletters order by lettername, subletter", "")
     End Sub
     ' The sub categories saved for the document type chosen.
     Private Sub LoadSubLetterNames()
