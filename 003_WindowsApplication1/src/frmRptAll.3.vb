@@ -16,9 +16,9 @@ Partial Public Class frmRptAll
     Private Sub frmRptAll_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             p_bActiveForm = True
-            ' Closing is cancelled unless _WithCashonbank is True, but Clear still runs below, so
-            ' a cancelled close still clears the form.
-            If _WithCashonbank = False Then
+            ' Closing is cancelled unless the toolbar's Close set mblnCancel, but Clear still runs
+            ' below, so a cancelled close still clears the form.
+            If mblnCancel = False Then
                 e.Cancel = True
             End If
 

@@ -110,42 +110,45 @@ Partial Public Class frmRptAll
             arycolType = New ArrayList
             Dim icol As Integer
             ' Report 21 gets an Email button in place of Export; otherwise the two lists are the
-            ' same. LD_ToolBar receives the names in this order.
+            ' same. LD_ToolBar receives the names in this order; the digit after "$" is the image
+            ' index that BarManagerRptAll_ItemClick dispatches on (0 print, 1 the rows to a file,
+            ' 2 the report, 3 close).
             If GblRptID = 21 Then
                 icol = arycolType.Add("New")
                 icol = arycolType.Add("Email")
-                icol = arycolType.Add("Save")
-                icol = arycolType.Add("Print")
-                icol = arycolType.Add("Preview")
-                icol = arycolType.Add("Close")
+                icol = arycolType.Add("Save$1")
+                icol = arycolType.Add("Print$0")
+                icol = arycolType.Add("Preview$2")
+                icol = arycolType.Add("Close$3")
             Else
 
                 icol = arycolType.Add("New")
                 icol = arycolType.Add("Export")
-                icol = arycolType.Add("Save")
-                icol = arycolType.Add("Print")
-                icol = arycolType.Add("Preview")
-                icol = arycolType.Add("Close")
+                icol = arycolType.Add("Save$1")
+                icol = arycolType.Add("Print$0")
+                icol = arycolType.Add("Preview$2")
+                icol = arycolType.Add("Close$3")
             End If
             toolbar = New LDToolBar()
 
             toolbar.LD_ToolBar(Me, BarManagerRptAll, Bar1, arycolType)
 
-            ' Items are late-bound, so every item in BarManagerRptAll.Items must expose image,
-            ' Visibility and Caption. If image is Nothing, the Trim call throws. Items with a
-            ' blank image are left as they are.
+            ' Items are late-bound, so every item in BarManagerRptAll.Items must expose Name,
+            ' Visibility and Caption. Each item's image is named as the item (LD_ToolBar's Name,
+            ' without "&"). If Name is Nothing, the Trim call throws. Items with a blank name are
+            ' left as they are.
             For Each bItem As Object In BarManagerRptAll.Items
-                If Not bItem.image.Trim = "" Then
+                If Not bItem.Name.Trim = "" Then
 
                     ' The Export item added above is hidden for every report, and every other item
-                    ' with an image name is made visible. Option Compare Text makes this match
-                    ' ignore case. Each caption is then set to its image name.
-                    If bItem.image = "Export" Then
-                        bItem.Visibility = False
+                    ' with a name is made visible. Option Compare Text makes this match ignore
+                    ' case. Each caption is then set to its name.
+                    If bItem.Name = "Export" Then
+                        bItem.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
                     Else
-                        bItem.Visibility = True
+                        bItem.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
                     End If
-                    bItem.Caption = bItem.image
+                    bItem.Caption = bItem.Name
                 End If
             Next
 

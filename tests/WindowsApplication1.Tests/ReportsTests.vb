@@ -123,20 +123,10 @@ Public Class ReportsTests
         End Get
     End Property
 
-    ''' <summary>Clicks a report item and gives the screen it opened. frmRptAll's load reads an image name from each of its
-    ''' toolbar's items, which DevExpress's items do not have, so it shows the program's error message once (README,
-    ''' report screens); frmcomrpt, whose output lookup's columns come from the hidden string table, opens without one.</summary>
-    Private Shared Function OpenReport(Of T As Form)(menu As WindowsApplication1.frmMenu, item As String) As T
-        Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
-        Application.DoEvents()
-        Assert.Equal(If(GetType(T) Is GetType(WindowsApplication1.frmcomrpt), New String() {}, {"ZENSATRO -  Application Error"}), shown)
-        Return menu.MdiChildren.OfType(Of T)().Last()
-    End Function
-
     <Theory, MemberData(NameOf(RptAllItems))>
     Public Sub CommonReportOpensForItsMenuItem(item As String, index As Integer)
         Using menu = LoggedInMenu()
-            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
+            Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, item)
             Assert.Equal(index, CInt(screen.pnMenuIndex))
             Assert.True(screen.Visible)
         End Using
@@ -172,11 +162,11 @@ Public Class ReportsTests
     <Theory, MemberData(NameOf(RptAllReports))>
     Public Sub CommonReportListsItsRowsForItsMenuItem(item As String, column As String, value As String)
         Using menu = LoggedInMenu()
-            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
+            Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, item)
             CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
             CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
-            ' Refresh shows the menu item's report (its clsReport method's own SQL) on the grid.
-            LoginTests.Answering(Sub() Run(screen, "FrmRefresh"))
+            ' Preview shows the menu item's report (its clsReport method's own SQL) on the grid.
+            LoginTests.Answering(Sub() Toolbar(screen, "Preview", "BarManagerRptAll"))
             Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Contains(value, Enumerable.Range(0, grid.RowCount).Select(Function(i) Convert.ToString(grid.GetRowCellValue(i, column))))
         End Using
@@ -209,10 +199,10 @@ Public Class ReportsTests
         Execute(insert)
         Try
             Using menu = LoggedInMenu()
-                Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
+                Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, item)
                 CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
                 CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
-                Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmRefresh")))
+                Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Preview", "BarManagerRptAll")))
                 Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
                 Assert.Contains(value, Enumerable.Range(0, grid.RowCount).Select(Function(i) Convert.ToString(grid.GetRowCellValue(i, column))))
             End Using
@@ -238,38 +228,43 @@ Public Class ReportsTests
     <Theory, MemberData(NameOf(RptAllNamedReports))>
     Public Sub CommonReportListsTheRowsOfTheReportTypedInItsReportBox(item As String, report As String, column As String, value As String)
         Using menu = LoggedInMenu()
-            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
+            Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, item)
             CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
             CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
             CType(Member(screen, "CboReport"), DevExpress.XtraEditors.ComboBoxEdit).Text = report
-            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmRefresh")))
+            Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Preview", "BarManagerRptAll")))
             Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Contains(value, Enumerable.Range(0, grid.RowCount).Select(Function(i) Convert.ToString(grid.GetRowCellValue(i, column))))
         End Using
     End Sub
 
+    ''' <summary>The toolbar the load leaves (Export hidden by its own rule) lists, writes and closes the report.</summary>
     <Fact>
-    Public Sub ClientReportShowsTheTransmittedClientsAndExportsThem()
+    Public Sub ClientReportShowsTheTransmittedClientsSavesThemAndCloses()
         Using menu = LoggedInMenu()
-            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, "mnurptclient")
+            Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, "mnurptclient")
+            Dim bar = CType(Member(screen, "BarManagerRptAll"), DevExpress.XtraBars.BarManager).Items.Cast(Of DevExpress.XtraBars.BarItem)()
+            Assert.Equal({"New", "Save", "Print", "Preview", "Close"}, bar.Where(Function(i) i.IsShown).Select(Function(i) i.Caption))
             CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
             CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
-            ' Refresh shows the menu item's report (clsReport.ComRpt1, the transmitted clients) on the grid.
-            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmRefresh")))
+            ' Preview shows the menu item's report (clsReport.ComRpt1, the transmitted clients) on the grid.
+            Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Preview", "BarManagerRptAll")))
             Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Equal(2, grid.RowCount)
             Assert.Equal("C0001", grid.GetRowCellValue(0, "CLIENTCODE"))
             Assert.Equal("ABCPD5678L", grid.GetRowCellValue(1, "PANNUMBER"))
-            ' Export writes the grid's rows for a spreadsheet (frmExcelsheet), named after the screen's caption in the
+            ' Save writes the grid's rows for a spreadsheet (frmExcelsheet), named after the screen's caption in the
             ' temporary folder, which other test runs on this machine share: the caption is made this run's own.
             screen.Text &= Process.GetCurrentProcess().Id
             Dim file = IO.Path.Combine(IO.Path.GetTempPath(), screen.Text.Replace(" ", "") & ".csv")
             IO.File.Delete(file)
-            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmExceldata")))
+            Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Save", "BarManagerRptAll")))
             Dim lines = IO.File.ReadAllLines(file)
             Assert.Contains("CLIENTCODE", lines(0))
             Assert.Contains(lines, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI"))
             IO.File.Delete(file)
+            Toolbar(screen, "Close", "BarManagerRptAll")
+            Assert.True(screen.IsDisposed)
         End Using
     End Sub
 
@@ -291,10 +286,10 @@ Public Class ReportsTests
 
     Private Shared Sub UtiBankStatusReportLists(branch As Boolean)
         Using menu = LoggedInMenu(branch)
-            Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, "mnuRptUTIBankStatus")
+            Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, "mnuRptUTIBankStatus")
             CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
             CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
-            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FrmRefresh")))
+            Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Preview", "BarManagerRptAll")))
             Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
             Dim row = Function(client As Integer) Enumerable.Range(0, grid.RowCount).Single(Function(r) CInt(grid.GetRowCellValue(r, "NCOMMONCLIENTNUMBER")) = client)
             Dim cdsl = row(2901)
