@@ -64,13 +64,13 @@ Partial Public Class FrmMailMergeMaster
             CboLetterName.Properties.Items.Add($"DOCUMENT TYPE 10")
             ' Option Compare Text makes this comparison case-insensitive, so "true" also matches.
             ' Types 11 to 14 and type 15 depend on the same value, so they never appear together.
-            If Usercode(16) = "True" Then
+            If GblConfigValues(16) = "True" Then
                 CboLetterName.Properties.Items.Add($"DOCUMENT TYPE 11")
                 Dim IdxOfCounter As Integer = CboLetterName.Properties.Items.Add($"DOCUMENT TYPE 12")
                 CboLetterName.Properties.Items.Add($"DOCUMENT TYPE 13")
                 Dim IdxOfKeyInControlReleaseLetter As Integer = CboLetterName.Properties.Items.Add($"DOCUMENT TYPE 14")
             End If
-            Select Case Usercode(16)
+            Select Case GblConfigValues(16)
                 Case "SEA"
                     CboLetterName.Properties.Items.Add($"DOCUMENT TYPE 15")
             End Select

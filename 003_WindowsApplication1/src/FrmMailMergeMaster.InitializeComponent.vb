@@ -18,6 +18,12 @@ Partial Public Class FrmMailMergeMaster
         ClientMasterLayout.Lay(Me, Nothing, Nothing,
             {CboLetterName, cbosublettername, cTxtLetterDesc, CmdSave, templateRichEditControl, rchtxtEmailBody, grConMailingList},
             {"CboLetterName", "cbosublettername", "cTxtLetterDesc", "CmdSave", "templateRichEditControl", "rchtxtEmailBody", "grConMailingList"})
+        ' The saved document types' grid, alone on the last row, is made tall enough to list them.
+        Dim loLayout = CType(Me.Controls("LayoutControl1"), DevExpress.XtraLayout.LayoutControl)
+        loLayout.BeginUpdate()
+        Me.grConMailingList.Height = 300
+        loLayout.GetItemByControl(Me.grConMailingList).Size = New System.Drawing.Size(980, 300)
+        loLayout.EndUpdate()
         Me.ClientSize = New System.Drawing.Size(1000, 600)
         Me.Name = "FrmMailMergeMaster"
         Me.Text = "Mail Merge Master"

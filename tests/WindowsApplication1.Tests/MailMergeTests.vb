@@ -5,13 +5,15 @@ Imports Xunit
 ' user after an HO login, against the local database (db/start.sh, db/157_mail_merge.sql). Needs an X display.
 Public Class MailMergeTests
     ''' <summary>Mail Merge Master: a document type with its sub category, description, letter and e-mail body is saved
-    ''' on Yes, listed and its sub category offered; saved again it changes that row; an empty description stops the
-    ''' save with the screen's message before any row is written.</summary>
+    ''' on Yes, listed and its sub category offered; saved again it changes that row, which the screen opened again lists;
+    ''' an empty description stops the save with the screen's message before any row is written.</summary>
     <Fact>
     Public Sub MailMergeMasterSavesADocumentTypeAndChangesIt()
-        Dim opened = OtherMastersTests.Opened("mnuMailMergeMaster", "FrmMailMergeMaster")
+        Dim opening As List(Of String) = Nothing
+        Dim opened = OtherMastersTests.Opened("mnuMailMergeMaster", "FrmMailMergeMaster", shown:=opening)
         Dim screen = opened.Screen
         Try
+            Assert.Empty(opening)
             OtherMastersTests.Rows("delete from mailmergeletters where lettername = :a", "DOCUMENT TYPE 3")
             Dim letter = OtherMastersTests.Member(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "CboLetterName")
             Dim subLetter = OtherMastersTests.Member(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cbosublettername")
@@ -45,6 +47,14 @@ Public Class MailMergeTests
             saved = OtherMastersTests.Rows("select letterdesc from mailmergeletters where lettername = :a", "DOCUMENT TYPE 3").Rows
             Assert.Equal(1, saved.Count)
             Assert.Equal("Welcome letter, second", CStr(saved(0)("letterdesc")))
+
+            ' Opened again from its menu item, the screen lists the changed type as its load reads it.
+            Dim menu = screen.MdiParent
+            OtherMastersTests.Leave(opened)
+            Assert.Empty(OtherMastersTests.Doing(Sub() opened.Button.PerformClick()))
+            opened.Screen = menu.MdiChildren.Single(Function(f) TypeOf f Is WindowsApplication1.FrmMailMergeMaster AndAlso Not f.IsDisposed)
+            list = CType(OtherMastersTests.Member(Of DevExpress.XtraGrid.GridControl)(opened.Screen, "grConMailingList").DataSource, DataTable)
+            Assert.Contains(list.Rows.Cast(Of DataRow), Function(r) CStr(r("letterdesc")) = "Welcome letter, second")
         Finally
             OtherMastersTests.Leave(opened)
         End Try
