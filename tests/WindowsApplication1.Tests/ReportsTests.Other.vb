@@ -30,11 +30,11 @@ Partial Public Class ReportsTests
                                                       Edit(screen, "cboUser").EditValue = "CCMADMIN"
                                                       Edit(screen, "cboReportOption").EditValue = "Zone Wise"
                                                   End Sub))
-                Assert.Empty(LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
+                Assert.Empty(LoginTests.Answering(Sub() CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
                 Dim grid = CType(Member(screen, "grvAccountSummary"), DevExpress.XtraGrid.Views.Grid.GridView)
                 Dim zone = Enumerable.Range(0, grid.RowCount).Single(Function(r) CStr(grid.GetRowCellValue(r, "ZoneCode")) = "RZ1")
                 Assert.Equal({1, 1, 1, 1}, {"AccountPunched", "AccountOpened", "AccountRejected", "InwardCount"}.Select(Function(c) CInt(grid.GetRowCellValue(zone, c))))
-                Assert.Contains(ShownRows(Sub() Run(screen, "cmdExcel_Click", screen, EventArgs.Empty)), Function(l) l.Contains("RZ1") AndAlso l.Contains("REPORT ZONE"))
+                Assert.Contains(ShownRows(Sub() CType(Member(screen, "cmdExcel"), DevExpress.XtraEditors.SimpleButton).PerformClick()), Function(l) l.Contains("RZ1") AndAlso l.Contains("REPORT ZONE"))
             Finally
                 Execute("delete from tblclientinward where cclientcode = 'RPT931'")
                 Execute("delete from tblauditclmast where ncommonclientnumber = 9931")
@@ -62,13 +62,13 @@ Partial Public Class ReportsTests
                 CType(Member(screen, "ccboReportType"), DevExpress.XtraEditors.ComboBoxEdit).Text = "JOBBING BROK DETAILS VERIFY"
                 Edit(screen, "dteDateFrom").EditValue = New Date(2000, 1, 1)
                 Edit(screen, "dteDateTo").EditValue = Date.Today
-                Assert.Empty(LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
+                Assert.Empty(LoginTests.Answering(Sub() CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
                 Dim grid = CType(Member(screen, "grvwAuditBankDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
                 Dim client = Enumerable.Range(0, grid.RowCount).Single(Function(r) CStr(grid.GetRowCellValue(r, "LD Client Code")) = "OWN932")
                 Assert.Equal("JB01", grid.GetRowCellValue(client, "LdBrokCode"))
                 Assert.Equal("JB02", grid.GetRowCellValue(client, "CcmBrokCode"))
                 Assert.Contains(ShownRows(Sub() Run(screen, "cmdPrint_Click", screen, EventArgs.Empty)), Function(l) l.Contains("OWN932") AndAlso l.Contains("JB02"))
-                Assert.Contains(ShownRows(Sub() Run(screen, "cmdExcel_Click", screen, EventArgs.Empty)), Function(l) l.Contains("OWN932") AndAlso l.Contains("JB01"))
+                Assert.Contains(ShownRows(Sub() CType(Member(screen, "cmdExcel"), DevExpress.XtraEditors.SimpleButton).PerformClick()), Function(l) l.Contains("OWN932") AndAlso l.Contains("JB01"))
             Finally
                 Execute("delete from ldbo.clientjob where code = 'L932'")
                 Execute("delete from ldbo.ldfibs where code = 'L932'")
