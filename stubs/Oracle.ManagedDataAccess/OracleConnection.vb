@@ -89,7 +89,10 @@ Namespace Oracle.ManagedDataAccess.Client
             Return links
         End Function
 
-        ''' <summary>Opens with the current credentials and changes the user's password to newPassword.</summary>
+        ''' <summary>
+        ''' Opens with the current credentials and changes the user's password to newPassword. The sessions pooled under
+        ''' the old password are given up, so that the old password no longer logs in, as on Oracle.
+        ''' </summary>
         Public Sub OpenWithNewPassword(newPassword As String)
             Open()
             Try
@@ -100,6 +103,7 @@ Namespace Oracle.ManagedDataAccess.Client
                 Close()
                 Throw OracleException.From(ex)
             End Try
+            NpgsqlConnection.ClearPool(Npg)
             Dim ora As New DbConnectionStringBuilder() With {.ConnectionString = _connectionString}
             ora("Password") = newPassword
             _connectionString = ora.ConnectionString

@@ -92,4 +92,20 @@ Public Class DataServiceTests
         Assert.False(moHost.Channel("CCMADMIN", "wrong").CCMLogin(lcMessage))
         Assert.NotEqual("Successfully Connected.", lcMessage)
     End Sub
+
+    <Fact>
+    Public Sub ChangedPasswordRefusesTheOldOne()
+        Dim lcMessage As String = ""
+        Dim loService As IDataService = moHost.Channel("CCMADMIN", "Ccm12345")
+        Assert.True(loService.CCMLogin(lcMessage), lcMessage)
+        Try
+            Assert.True(loService.ChangePassword("Ccm@2026s"))
+            Assert.False(moHost.Channel("CCMADMIN", "Ccm12345").CCMLogin(lcMessage))
+            Assert.True(moHost.Channel("CCMADMIN", "Ccm@2026s").CCMLogin(lcMessage), lcMessage)
+        Finally
+            ' The other tests log in with the seeded password.
+            loService = moHost.Channel("CCMADMIN", "Ccm@2026s")
+            If loService.CCMLogin(lcMessage) Then loService.ChangePassword("Ccm12345")
+        End Try
+    End Sub
 End Class
