@@ -87,7 +87,8 @@ Partial Module generalmodule
             If gLoginType = LoginType.Branch And gcwebfileupload = "Y" Then
                 Dim obj As New Net.WebClient
                 Dim buserauth As String = ""
-                FtpDownload = ServiceEndpoint.CCMServiceClient.FtpDownloadFile(filepath, gcHostname, filename, gcFTPportnumber, gcFTPUserID, gcFTPUserpassword, IIf(gbUsePassive, 1, 0), IIf(gbkeepalive, 1, 0), buserauth)
+                ' The service decrypts the FTP host, port, user and password, as its own FtpDownload encrypts them.
+                FtpDownload = ServiceEndpoint.CCMServiceClient.FtpDownloadFile(filepath, CommonCryptoEngine.Encrypt(gcHostname), filename, CommonCryptoEngine.Encrypt(gcFTPportnumber), CommonCryptoEngine.Encrypt(gcFTPUserID), CommonCryptoEngine.Encrypt(gcFTPUserpassword), IIf(gbUsePassive, 1, 0), IIf(gbkeepalive, 1, 0), buserauth)
 
                 obj.DownloadFile(ServiceEndpoint.CCMServiceUri.Replace("DataService.svc", "") + "Download/" + filename, filepath + "/" + filename)
                 ' A failed web download throws and ends in the catch, returning False.

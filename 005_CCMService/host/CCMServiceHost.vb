@@ -37,6 +37,9 @@ Public Module CCMServiceHost
             ' One DataService per call, as basicHttpBinding (no session) gives under IIS: each call reads its caller's token.
             loService.Description.Behaviors.Find(Of ServiceBehaviorAttribute)().InstanceContextMode = InstanceContextMode.PerCall
             loService.Open()
+            ' Folders that the settings name relatively are the site's: rptfilepath, where FtpDownloadFile writes what a
+            ' Branch client then fetches from /Download/, is the upload folder below.
+            Directory.SetCurrentDirectory(HttpRuntime.AppDomainAppPath)
             ' The site's upload folder, as the IIS site had it, the folder mail is dropped in and the e-KYC acknowledgements' folder.
             Directory.CreateDirectory(CCMService.Utility.DownloadPath)
             Directory.CreateDirectory(CType(ConfigurationManager.GetSection("system.net/mailSettings/smtp"), SmtpSection).SpecifiedPickupDirectory.PickupDirectoryLocation)
@@ -54,15 +57,14 @@ Public Module CCMServiceHost
         ''' <summary>Runs one page request and writes its answer back.</summary>
         Private Sub ServePage(poContext As HttpListenerContext)
             Try
-                Using loBody As New MemoryStream(), loOut As New StringWriter()
+                Using loBody As New MemoryStream()
                     poContext.Request.InputStream.CopyTo(loBody)
-                    Dim loRequest As New PageRequest(poContext.Request.Url.AbsolutePath.TrimStart("/"c), poContext.Request.Url.Query.TrimStart("?"c), loOut,
+                    Dim loRequest As New PageRequest(poContext.Request.Url.AbsolutePath.TrimStart("/"c), poContext.Request.Url.Query.TrimStart("?"c),
                                                      poContext.Request.HttpMethod, poContext.Request.ContentType, loBody.ToArray())
                     HttpRuntime.ProcessRequest(loRequest)
                     loRequest.Done.WaitOne()
                     poContext.Response.StatusCode = loRequest.Status
-                    Dim laOut() As Byte = Text.Encoding.UTF8.GetBytes(loOut.ToString())
-                    poContext.Response.OutputStream.Write(laOut, 0, laOut.Length)
+                    loRequest.Answer.WriteTo(poContext.Response.OutputStream)
                 End Using
             Catch ex As Exception
                 poContext.Response.StatusCode = 500
@@ -111,16 +113,41 @@ Public Module CCMServiceHost
         End Sub
     End Class
 
-    ''' <summary>A SimpleWorkerRequest that also carries the verb, content type and body (form posts, file uploads).</summary>
+    ''' <summary>
+    ''' A SimpleWorkerRequest that also carries the verb, content type and body (form posts, file uploads), names the whole
+    ''' path as the file asked for (SimpleWorkerRequest takes all after a first folder as path info, so that a file of the
+    ''' Download folder is not found) and keeps the answer's bytes as the page or file gives them.
+    ''' </summary>
     Private Class PageRequest
         Inherits SimpleWorkerRequest
-        Private ReadOnly mcVerb As String, mcContentType As String, maBody() As Byte
+        Private ReadOnly mcPage As String, mcVerb As String, mcContentType As String, maBody() As Byte
         Public ReadOnly Done As New ManualResetEvent(False)
+        Public ReadOnly Answer As New MemoryStream()
         Public Status As Integer = 200
 
-        Public Sub New(pcPage As String, pcQuery As String, poOut As TextWriter, pcVerb As String, pcContentType As String, paBody() As Byte)
-            MyBase.New(pcPage, pcQuery, poOut)
-            mcVerb = pcVerb : mcContentType = pcContentType : maBody = paBody
+        Public Sub New(pcPage As String, pcQuery As String, pcVerb As String, pcContentType As String, paBody() As Byte)
+            MyBase.New(pcPage, pcQuery, TextWriter.Null)
+            mcPage = pcPage : mcVerb = pcVerb : mcContentType = pcContentType : maBody = paBody
+        End Sub
+
+        Public Overrides Function GetFilePath() As String
+            Return "/" & mcPage
+        End Function
+        Public Overrides Function GetUriPath() As String
+            Return "/" & mcPage
+        End Function
+        Public Overrides Function GetPathInfo() As String
+            Return ""
+        End Function
+        Public Overrides Function GetFilePathTranslated() As String
+            Return Path.Combine(HttpRuntime.AppDomainAppPath, mcPage)
+        End Function
+        Public Overrides Sub SendResponseFromMemory(data() As Byte, length As Integer)
+            Answer.Write(data, 0, length)
+        End Sub
+        Public Overrides Sub SendResponseFromFile(filename As String, offset As Long, length As Long)
+            Dim laFile() As Byte = File.ReadAllBytes(filename)
+            Answer.Write(laFile, CInt(offset), CInt(If(length < 0, laFile.Length - offset, length)))
         End Sub
 
         Public Overrides Function GetHttpVerbName() As String

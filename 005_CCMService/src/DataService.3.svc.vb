@@ -162,8 +162,8 @@ Partial Public Class DataService
                         request = DirectCast(System.Net.WebRequest.Create(Trim(lcFTPHost) & Trim(filename)), System.Net.FtpWebRequest)
                         requestUri = Trim(lcFTPHost) & Trim(filename)
                     Else
-                        request = DirectCast(System.Net.WebRequest.Create(Trim(lcFTPHost).TrimEnd("/"c) & "/" & lcFTPPort.ToString.Trim & "/" & Trim(filename)), System.Net.FtpWebRequest)
-                        requestUri = Trim(lcFTPHost).TrimEnd("/"c) & "/" & lcFTPPort.ToString.Trim & "/" & Trim(filename)
+                        request = DirectCast(System.Net.WebRequest.Create(Trim(lcFTPHost).TrimEnd("/"c) & ":" & lcFTPPort.ToString.Trim & "/" & Trim(filename)), System.Net.FtpWebRequest)
+                        requestUri = Trim(lcFTPHost).TrimEnd("/"c) & ":" & lcFTPPort.ToString.Trim & "/" & Trim(filename)
 
                     End If
                 Else
@@ -172,8 +172,8 @@ Partial Public Class DataService
                         request = DirectCast(System.Net.WebRequest.Create(Trim(lcFTPHost) & gcextrapath & "/" & Trim(filename)), System.Net.FtpWebRequest)
                         requestUri = Trim(lcFTPHost) & gcextrapath & "/" & Trim(filename)
                     Else
-                        request = DirectCast(System.Net.WebRequest.Create(Trim(lcFTPHost).TrimEnd("/"c) & "/" & lcFTPPort.ToString.Trim & "/" & gcextrapath & "/" & Trim(filename)), System.Net.FtpWebRequest)
-                        requestUri = Trim(lcFTPHost).TrimEnd("/"c) & "/" & lcFTPPort.ToString.Trim & "/" & gcextrapath & "/" & Trim(filename)
+                        request = DirectCast(System.Net.WebRequest.Create(Trim(lcFTPHost).TrimEnd("/"c) & ":" & lcFTPPort.ToString.Trim & "/" & gcextrapath & "/" & Trim(filename)), System.Net.FtpWebRequest)
+                        requestUri = Trim(lcFTPHost).TrimEnd("/"c) & ":" & lcFTPPort.ToString.Trim & "/" & gcextrapath & "/" & Trim(filename)
                     End If
                 End If
                 currentstep = 10

@@ -36,22 +36,26 @@ Public Class BranchLoginTests
         Return loHost
     End Function
 
+    ''' <summary>Logs the seeded user in through the service, as a Branch login.</summary>
+    Private Shared Sub BranchLogIn()
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            ' The Branch type reaches the login control as frmMenu's relogin brings it (through gLoginType).
+            Dim shown = LoginTests.Answering(Sub()
+                                                 ok = login.OnLoginLoad()
+                                                 Global_("gLoginType").SetValue(Nothing, 1)
+                                                 ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                             End Sub)
+            Assert.True(ok, String.Join(" | ", shown))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SeededUserLogsInThroughTheServiceAndQueries()
         Using loHost As Process = StartedHost()
             Try
-                Using login As New WindowsApplication1.frmLogin()
-                    Dim ok As Boolean
-                    ' The Branch type reaches the login control as frmMenu's relogin brings it (through gLoginType).
-                    Dim shown = LoginTests.Answering(Sub()
-                                                         ok = login.OnLoginLoad()
-                                                         Global_("gLoginType").SetValue(Nothing, 1)
-                                                         ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
-                                                     End Sub)
-                    Assert.Empty(shown)
-                    Assert.True(ok)
-                    Assert.Equal("0010", Global_("gCompanyinfo").GetValue(Nothing)(16))
-                End Using
+                BranchLogIn()
+                Assert.Equal("0010", Global_("gCompanyinfo").GetValue(Nothing)(16))
 
                 Dim loClient As WindowsApplication1.DataProxy.DataServiceClient = Program.GetType("WindowsApplication1.ServiceEndpoint").GetField("CCMServiceClient").GetValue(Nothing)
                 Dim loUnzip As New WindowsApplication1.ZipFileOperation_Client()
@@ -70,6 +74,34 @@ Public Class BranchLoginTests
                 Dim laCheck() As Object = {"CCMADMIN", "Ccm12345", "CCM", ""}
                 Assert.True(Program.GetType("WindowsApplication1.ModDataCall").GetMethod("DP_Connect", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, laCheck), laCheck(3))
             Finally
+                Global_("gLoginType").SetValue(Nothing, 0)
+                If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' With web file upload on, a Branch login's download (FtpDownload, as the retransmit fetches its NSDL files) has the
+    ''' service fetch the file from the company's FTP host (127.0.0.1:2121) into the service's Download folder, and reads
+    ''' it from there.
+    ''' </summary>
+    <Fact>
+    Public Sub BranchDownloadComesThroughTheService()
+        ' A content of its own each run, so that a file an earlier run left is not taken for it.
+        Dim lcName As String = "NSDLPOABR1416.csv", lcContent As String = "BR1416,KAVITA DESAI,IN300001," & Guid.NewGuid().ToString("N")
+        Dim lcLocal As String = Path.Combine(Path.GetTempPath(), "nsdloutput")
+        Directory.CreateDirectory(lcLocal)
+        Using loHost As Process = StartedHost(), loFtp As New AdminUtilitiesTests.FtpReceiver()
+            Try
+                BranchLogIn()
+                File.WriteAllText(Path.Combine("/tmp/ccm/utl_file", lcName), lcContent)
+                Global_("gcwebfileupload").SetValue(Nothing, "Y")
+                Dim ok As Boolean
+                Assert.Empty(LoginTests.Answering(Sub() ok = Program.GetType("WindowsApplication1.generalmodule").GetMethod("FtpDownload").Invoke(Nothing, {lcLocal, lcName})))
+                Assert.True(ok)
+                Assert.Equal(lcContent, File.ReadAllText(Path.Combine(lcLocal, lcName)))
+            Finally
+                Global_("gcwebfileupload").SetValue(Nothing, "N")
                 Global_("gLoginType").SetValue(Nothing, 0)
                 If Not loHost.HasExited Then loHost.Kill() : loHost.WaitForExit()
             End Try
