@@ -29,6 +29,7 @@ Partial Public Class FrmCore
     Public mbTreatCharAsValid As Boolean = False
     Public mbApplyCDSLColIndex As Boolean = True
     Public mnPosition As Integer = 0
+    Public IsExiting As Boolean
 
     Public Event FormCleared()
 

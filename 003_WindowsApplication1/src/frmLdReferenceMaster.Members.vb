@@ -18,8 +18,6 @@ Partial Public Class frmLdReferenceMaster
         gclsClsMasterLookup = mobjMasterlookup
         gclsclsLdmasterdetails = mObjLDMasterdetails
     End Sub
-    ' The flag the toolbar's Exit sets (late-bound) before it closes the screen.
-    Public IsExiting As Boolean
     Private Sub LoadNewBlock()
         frmLdReferenceMaster_Load()
         ControlInfo.AssignControlInfo(Of LDReferenceMaster)(Me)

@@ -370,19 +370,24 @@ Public Class LdGeneralMastersTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub ReferenceMasterExitsAndGivesItsMenuItemBack()
+    ''' <summary>Exit on the toolbar of FrmCore's screens asks first, closes the screen and gives its menu item back (the
+    ''' reference master's records, which Add and the navigator need, come from the hidden string table, README).</summary>
+    <Theory>
+    <InlineData("mnuldrefmast", "frmLdReferenceMaster")>
+    <InlineData("mnuldzonal", "frmLDZonalmaster")>
+    <InlineData("mnuLdPoaCategoryMaster", "FrmLdPOACategory")>
+    <InlineData("mnucarryBrok", "frmDisplayCarrybrok")>
+    Public Sub ExitClosesTheScreenAndGivesItsMenuItemBack(menuItem As String, screenName As String)
         Dim menu = LoggedInMenu()
-        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldrefmast", Any).GetValue(menu)
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(menuItem, Any).GetValue(menu)
         Try
             Replying("OK", Sub()
                                item.PerformClick()
                                Application.DoEvents()
                            End Sub)
-            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLdReferenceMaster")
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName)
             Assert.False(item.Enabled)
-            ' Its records, which Add and the navigator need, come from the hidden string table (README); Exit asks first.
-            Assert.Contains(Click(screen, "Exit", "Yes"), Function(m) m.Contains("Do You Want To Exit ?"))
+            Assert.Equal({"ZENSATRO - " & screen.Text & ":  Do You Want To Exit ?   "}, Click(screen, "Exit", "Yes"))
             Assert.True(screen.IsDisposed)
             Assert.True(item.Enabled)
         Finally
