@@ -247,7 +247,7 @@ END $$;
 -- Employee Master, with the L&D zones and branches it offers (ldbo.tblzonalmaster, ldbo.branchho over the link).
 CREATE TABLE IF NOT EXISTS ldbo.tblzonalmaster (czocode varchar(10), czoname varchar(100), cfirmnumber varchar(10),
   caddress1 varchar(100), caddress2 varchar(100), caddress3 varchar(100));
-INSERT INTO ldbo.tblzonalmaster VALUES ('WEST', 'WESTERN ZONE'), ('NORTH', 'NORTHERN ZONE');
+INSERT INTO ldbo.tblzonalmaster VALUES ('WEST', 'WESTERN ZONE', '1'), ('NORTH', 'NORTHERN ZONE', '1');
 INSERT INTO ldbo.branchho (firmnumber, branchcode, branchname) VALUES ('1', 'MUM', 'MUMBAI');
 GRANT ALL ON ldbo.tblzonalmaster, ldbo.branchho TO dba;
 CREATE TABLE zensatro.tblempmaster (

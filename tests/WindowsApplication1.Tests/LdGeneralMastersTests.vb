@@ -295,10 +295,11 @@ Public Class LdGeneralMastersTests
         Dim menu = LoggedInMenu()
         Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldzonal", Any).GetValue(menu)
         Try
-            Replying("OK", Sub()
-                               item.PerformClick()
-                               Application.DoEvents()
-                           End Sub)
+            ' It opens on the first zone, each zone a firm's, with no message.
+            Assert.Empty(Replying("OK", Sub()
+                                            item.PerformClick()
+                                            Application.DoEvents()
+                                        End Sub))
             Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLDZonalmaster")
 
             ' Add for both firms; an empty name first gets the screen's own message.
@@ -323,7 +324,9 @@ Public Class LdGeneralMastersTests
             Assert.Contains("ZENSATRO - Ld Zonal Master: Updated Successfully.", Click(screen, "Save", "Yes"))
             Assert.Equal(2, Rows(Field(screen, "grConAllData")).Select("Code = 'SOUTH' AND Name = 'South Zone'").Length)
 
-            ' Delete it from the firms its firm grid ticks (both).
+            ' The save shows the first zone again: find it and delete it from the firms its firm grid ticks (both).
+            grid = Rows(Field(screen, "grConAllData"))
+            Replying("OK", Sub() Field(screen, "grVWAllData").FocusedRowHandle = grid.Rows.IndexOf(grid.Select("Code = 'SOUTH' AND FirmNumber = '1'").Single()))
             Assert.Contains("ZENSATRO - Ld Zonal Master: Deleted Successfully.", Click(screen, "Delete", "Yes"))
             Assert.Empty(Rows(Field(screen, "grConAllData")).Select("Code = 'SOUTH'"))
         Finally
