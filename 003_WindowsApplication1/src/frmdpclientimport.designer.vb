@@ -251,7 +251,7 @@ Partial Class frmDPClientImport
         Me.SelectClient.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SelectClient.AppearanceHeader.Options.UseFont = True
         Me.SelectClient.Caption = "Option"
-        Me.SelectClient.FieldName = "Option"
+        Me.SelectClient.FieldName = "Select"
         Me.SelectClient.Name = "SelectClient"
         Me.SelectClient.OptionsColumn.ShowInCustomizationForm = False
         Me.SelectClient.Visible = True

@@ -314,6 +314,7 @@ Namespace DevExpress.XtraGrid.Columns
         Private _width As Integer = 75
         Private _sortOrder As ColumnSortOrder
         Private _fieldName As String = ""
+        Private _columnEdit As RepositoryItem
         Friend View As ColumnView
         Public ReadOnly Property AppearanceCell As New AppearanceObject
         Public ReadOnly Property AppearanceHeader As New AppearanceObject
@@ -323,7 +324,6 @@ Namespace DevExpress.XtraGrid.Columns
         Public ReadOnly Property Summary As New GridColumnSummaryItemCollection
         Public ReadOnly Property SummaryItem As New GridColumnSummaryItem
         Public Property Name As String = ""
-        Public Property ColumnEdit As RepositoryItem
         Public Property Tag As Object
         Public Property ToolTip As String
         Public Property UnboundType As UnboundColumnType
@@ -346,6 +346,18 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
             Set(value As String)
                 _fieldName = If(value, "")
+                View?.ColumnsChanged()
+            End Set
+        End Property
+
+        ''' <summary>The editor that shows and edits the column's cells; set after binding, the view shows it at once.</summary>
+        Public Property ColumnEdit As RepositoryItem
+            Get
+                Return _columnEdit
+            End Get
+            Set(value As RepositoryItem)
+                If _columnEdit Is value Then Return
+                _columnEdit = value
                 View?.ColumnsChanged()
             End Set
         End Property

@@ -88,7 +88,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             grid.Controls.Add(Dgv)
             AddHandler Dgv.CurrentCellChanged, AddressOf DgvCurrentCellChanged
             AddHandler Dgv.CellFormatting, AddressOf DgvCellFormatting
-            AddHandler Dgv.CellValueChanged, Sub(s, e) If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then OnCellValueChanged(e.RowIndex, ColumnOf(e.ColumnIndex), Dgv(e.ColumnIndex, e.RowIndex).Value)
+            AddHandler Dgv.CellValueChanged, Sub(s, e) If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then OnCellValueChanged(e.RowIndex, ColumnOf(e.ColumnIndex), If(TypeOf Dgv(e.ColumnIndex, e.RowIndex) Is CheckCell, GetRowCellValue(e.RowIndex, ColumnOf(e.ColumnIndex)), Dgv(e.ColumnIndex, e.RowIndex).Value))
             AddHandler Dgv.CellBeginEdit, Sub(s, e)
                                               Dim c As New CancelEventArgs
                                               RaiseEvent ShowingEditor(Me, c)
@@ -185,7 +185,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim col As DataGridViewColumn
                 If TypeOf c.ColumnEdit Is RepositoryItemCheckEdit OrElse (c.ColumnEdit Is Nothing AndAlso FieldType(c.FieldName) Is GetType(Boolean)) Then
                     Dim cb = TryCast(c.ColumnEdit, RepositoryItemCheckEdit)
-                    col = New DataGridViewCheckBoxColumn With {.TrueValue = If(cb?.ValueChecked, True), .FalseValue = If(cb?.ValueUnchecked, False)}
+                    Dim ft = FieldType(c.FieldName)
+                    col = New DataGridViewCheckBoxColumn With {.CellTemplate = New CheckCell, .TrueValue = AsFieldNumber(If(cb?.ValueChecked, True), ft), .FalseValue = AsFieldNumber(If(cb?.ValueUnchecked, False), ft)}
                 Else
                     col = New DataGridViewTextBoxColumn()
                 End If
@@ -205,6 +206,27 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dgv.AutoSizeColumnsMode = If(OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
             _syncing = False
         End Sub
+
+        ''' <summary>A cell of a check editor's column: the data grid view ticks only True, so its field's checked value
+        ''' shows as True and its unchecked value as False, and a tick writes the checked or unchecked value back.</summary>
+        Private Class CheckCell
+            Inherits DataGridViewCheckBoxCell
+            Protected Overrides Function GetValue(rowIndex As Integer) As Object
+                Dim v = MyBase.GetValue(rowIndex)
+                Dim col = CType(OwningColumn, DataGridViewCheckBoxColumn)
+                Return If(Equals(v, col.TrueValue), True, If(Equals(v, col.FalseValue), False, v))
+            End Function
+            Protected Overrides Function SetValue(rowIndex As Integer, value As Object) As Boolean
+                Dim col = CType(OwningColumn, DataGridViewCheckBoxColumn)
+                Return MyBase.SetValue(rowIndex, If(TypeOf value Is Boolean, If(CBool(value), col.TrueValue, col.FalseValue), value))
+            End Function
+        End Class
+
+        ''' <summary>A check editor's number in the numeric type of the field it ticks: its 1D ticks a field that holds 1.</summary>
+        Private Shared Function AsFieldNumber(value As Object, field As Type) As Object
+            Dim numeric = Function(t As Type) t IsNot Nothing AndAlso Type.GetTypeCode(t) >= TypeCode.SByte AndAlso Type.GetTypeCode(t) <= TypeCode.Decimal
+            Return If(numeric(field) AndAlso numeric(value.GetType()), Convert.ChangeType(value, field), value)
+        End Function
 
         Private Function ColumnOf(index As Integer) As GridColumn
             If Dgv Is Nothing OrElse index < 0 OrElse index >= Dgv.Columns.Count Then Return Nothing

@@ -51,7 +51,7 @@ Public Class FileImportTests
             Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbDPOption").Text = "CDSL"
             Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientImport")
             Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client BO ID"))).ToList()
-            OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnrefresh").PerformClick())
+            Assert.Empty(OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnrefresh").PerformClick()))
             Assert.Contains("1234567800001461", listed())
             Assert.Contains("1234567800001462", listed())
             shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "btnimport").PerformClick())
