@@ -162,9 +162,13 @@ Friend NotInheritable Class CommonGlobals
 End Class
 
 ''' <summary>The other program's query helper: this program's LD_DataTable under the signed-in login; a query that
-''' fails gives its error in pcError and no rows.</summary>
+''' fails gives its error in pcError and no rows. A query that is a procedure's name (CDSLdpID_Get, NSDLDPID_Get),
+''' followed or not by the conditions " AND ..." its callers add for the other program's server, is that procedure,
+''' whose cursor gives the rows.</summary>
 Friend NotInheritable Class clsSQLHelper
     Friend Shared Function FillTable(ByVal pcSql As String, ByVal pcConnect As String, ByVal pbEncrypt As Boolean, ByVal pcKey As String, ByRef pcError As String, ByVal pnDbms As Integer) As DataTable
+        Dim loName = Text.RegularExpressions.Regex.Match(pcSql, "^\s*(\w+)\s*(?:$|\sAND\s)", Text.RegularExpressions.RegexOptions.IgnoreCase)
+        If loName.Success Then Return If(TryCast(LD_ExecProcedure(loName.Groups(1).Value, New ArrayList From {"ocursor¥O¥R¥"}, gcUserId, gcUserPass, gcDataString(0), 3), DataTable), New DataTable)
         Return If(LD_DataTable(pcSql, gcUserId, gcUserPass, gcDataString(0), pcError), New DataTable)
     End Function
 End Class

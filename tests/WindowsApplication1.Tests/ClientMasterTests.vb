@@ -72,10 +72,11 @@ Public Class ClientMasterTests
             ' The pages of other firms' details stay off the tab strip.
             Assert.NotNull(Member(Of Control)(screen, "tbpagFatcaDetails").Parent)
             Assert.Null(Member(Of Control)(screen, "tbpagStkHoldPg").Parent)
-            ' Its load (FrmClientMaster_New.7) ran to its end: a new entry's title, the client code and name boxes
-            ' locked until a code is given, the general tab in front. Its CDSL and NSDL DP id look-ups
-            ' (CDSLdpID_Get, NSDLDPID_Get) are another program's query names, not SQL: the query helper shows each error.
-            Assert.Equal(New String() {"ZENSATRO -  Application Error", "ZENSATRO -  Application Error"}, shown.ToArray())
+            ' Its load (FrmClientMaster_New.7) ran to its end with no error: a new entry's title, the client code and
+            ' name boxes locked until a code is given, the general tab in front. Its CDSL and NSDL DP id look-ups name
+            ' procedures (CDSLdpID_Get, NSDLDPID_Get), which the query helper calls.
+            Assert.Empty(shown)
+            Assert.Equal("IN300001", Field(screen, "loUsrNSDLDetails", "ctxtnsdldpid").Text)
             Assert.Equal("Client Master", screen.Text)
             Assert.False(Member(Of Control)(screen, "ctxtClientCode").Enabled)
             Assert.False(Member(Of Control)(screen, "leAcType").Enabled)
