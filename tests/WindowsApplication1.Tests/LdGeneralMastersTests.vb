@@ -295,10 +295,11 @@ Public Class LdGeneralMastersTests
         Dim menu = LoggedInMenu()
         Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldzonal", Any).GetValue(menu)
         Try
-            Replying("OK", Sub()
-                               item.PerformClick()
-                               Application.DoEvents()
-                           End Sub)
+            ' It opens on the first zone, each zone a firm's, with no message.
+            Assert.Empty(Replying("OK", Sub()
+                                            item.PerformClick()
+                                            Application.DoEvents()
+                                        End Sub))
             Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLDZonalmaster")
 
             ' Add for both firms; an empty name first gets the screen's own message.
@@ -323,7 +324,9 @@ Public Class LdGeneralMastersTests
             Assert.Contains("ZENSATRO - Ld Zonal Master: Updated Successfully.", Click(screen, "Save", "Yes"))
             Assert.Equal(2, Rows(Field(screen, "grConAllData")).Select("Code = 'SOUTH' AND Name = 'South Zone'").Length)
 
-            ' Delete it from the firms its firm grid ticks (both).
+            ' The save shows the first zone again: find it and delete it from the firms its firm grid ticks (both).
+            grid = Rows(Field(screen, "grConAllData"))
+            Replying("OK", Sub() Field(screen, "grVWAllData").FocusedRowHandle = grid.Rows.IndexOf(grid.Select("Code = 'SOUTH' AND FirmNumber = '1'").Single()))
             Assert.Contains("ZENSATRO - Ld Zonal Master: Deleted Successfully.", Click(screen, "Delete", "Yes"))
             Assert.Empty(Rows(Field(screen, "grConAllData")).Select("Code = 'SOUTH'"))
         Finally
@@ -370,19 +373,24 @@ Public Class LdGeneralMastersTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub ReferenceMasterExitsAndGivesItsMenuItemBack()
+    ''' <summary>Exit on the toolbar of FrmCore's screens asks first, closes the screen and gives its menu item back (the
+    ''' reference master's records, which Add and the navigator need, come from the hidden string table, README).</summary>
+    <Theory>
+    <InlineData("mnuldrefmast", "frmLdReferenceMaster")>
+    <InlineData("mnuldzonal", "frmLDZonalmaster")>
+    <InlineData("mnuLdPoaCategoryMaster", "FrmLdPOACategory")>
+    <InlineData("mnucarryBrok", "frmDisplayCarrybrok")>
+    Public Sub ExitClosesTheScreenAndGivesItsMenuItemBack(menuItem As String, screenName As String)
         Dim menu = LoggedInMenu()
-        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldrefmast", Any).GetValue(menu)
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(menuItem, Any).GetValue(menu)
         Try
             Replying("OK", Sub()
                                item.PerformClick()
                                Application.DoEvents()
                            End Sub)
-            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLdReferenceMaster")
+            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName)
             Assert.False(item.Enabled)
-            ' Its records, which Add and the navigator need, come from the hidden string table (README); Exit asks first.
-            Assert.Contains(Click(screen, "Exit", "Yes"), Function(m) m.Contains("Do You Want To Exit ?"))
+            Assert.Equal({"ZENSATRO - " & screen.Text & ":  Do You Want To Exit ?   "}, Click(screen, "Exit", "Yes"))
             Assert.True(screen.IsDisposed)
             Assert.True(item.Enabled)
         Finally
