@@ -1,14 +1,13 @@
 Imports System.IO
 Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
 ' The administration and utility screens (group D-admin-utilities) as frmMenu opens them after an HO login,
 ' against the local database (db/start.sh, db/121_admin_utilities.sql). The screens send their files by FTP to
-' the parameter's host (ftp://127.0.0.1:2121/), which puts them into the database's import folder; here a
-' small receiver does that. Needs an X display.
+' the parameter's host (ftp://127.0.0.1:2121/), the FTP server that db/start.sh starts, which puts them into the
+' database's import folder. Needs an X display.
 Public Class AdminUtilitiesTests
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase
     Private Const ImportFolder As String = "/tmp/ccm/utl_file"
@@ -97,72 +96,27 @@ Public Class AdminUtilitiesTests
         manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = name).PerformClick()
     End Sub
 
-    ''' <summary>An FTP server on 127.0.0.1:2121 (or the port given) that stores each uploaded file in the import
-    ''' folder and sends the files asked for from there.</summary>
+    ''' <summary>The files that the FTP server of the company parameters (db/start.sh, db/proftpd.conf) received into the
+    ''' import folder from its making on, as its transfer log lists them.</summary>
     Friend NotInheritable Class FtpReceiver
         Implements IDisposable
-        Private ReadOnly _listener As TcpListener
-        Public ReadOnly Received As New List(Of String)
+        Private Const TransferLog As String = "/tmp/ccm/ftpd/xferlog"
+        Private ReadOnly _from As Long = New FileInfo(TransferLog).Length
 
-        Public Sub New(Optional port As Integer = 2121)
-            _listener = New TcpListener(IPAddress.Loopback, port)
-            Directory.CreateDirectory(ImportFolder)
-            _listener.Start()
-            _listener.BeginAcceptTcpClient(AddressOf Accepted, Nothing)
-        End Sub
+        ''' <summary>A log line: its date (5 fields), seconds, host, bytes, the file, its type, action, direction (i:
+        ''' received), access mode, user, service, method, user id and status (c: complete).</summary>
+        Public ReadOnly Property Received As List(Of String)
+            Get
+                Using log As New FileStream(TransferLog, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), reader As New StreamReader(log)
+                    log.Seek(_from, SeekOrigin.Begin)
+                    Return reader.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Split(" "c)).
+                        Where(Function(f) f(11) = "i" AndAlso f(17) = "c").Select(Function(f) Path.GetFileName(f(8))).ToList()
+                End Using
+            End Get
+        End Property
 
-        Private Sub Accepted(ar As IAsyncResult)
-            Dim conn As TcpClient
-            Try
-                conn = _listener.EndAcceptTcpClient(ar)
-            Catch ex As ObjectDisposedException
-                Return
-            End Try
-            _listener.BeginAcceptTcpClient(AddressOf Accepted, Nothing)
-            Using reader As New StreamReader(conn.GetStream()), writer As New StreamWriter(conn.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
-                Dim data As TcpListener = Nothing
-                writer.WriteLine("220 ready")
-                Do
-                    Dim line = reader.ReadLine()
-                    If line Is Nothing Then Exit Do
-                    Dim verb = line.Split(" "c)(0).ToUpperInvariant()
-                    Dim arg = If(line.Length > verb.Length, line.Substring(verb.Length + 1), "")
-                    Select Case verb
-                        Case "USER" : writer.WriteLine("331 password")
-                        Case "PASS" : writer.WriteLine("230 logged in")
-                        Case "PWD" : writer.WriteLine("257 ""/""")
-                        Case "PASV", "EPSV"
-                            data = New TcpListener(IPAddress.Loopback, 0)
-                            data.Start()
-                            Dim port = CType(data.LocalEndpoint, IPEndPoint).Port
-                            writer.WriteLine(If(verb = "PASV", String.Format("227 Entering Passive Mode (127,0,0,1,{0},{1})", port \ 256, port Mod 256), String.Format("229 Entering Extended Passive Mode (|||{0}|)", port)))
-                        Case "STOR"
-                            writer.WriteLine("150 sending")
-                            Using upload = data.AcceptTcpClient(), file As New FileStream(Path.Combine(ImportFolder, Path.GetFileName(arg)), FileMode.Create)
-                                upload.GetStream().CopyTo(file)
-                            End Using
-                            data.Stop()
-                            SyncLock Received
-                                Received.Add(Path.GetFileName(arg))
-                            End SyncLock
-                            writer.WriteLine("226 stored")
-                        Case "RETR"
-                            writer.WriteLine("150 sending")
-                            Using download = data.AcceptTcpClient(), file = IO.File.OpenRead(Path.Combine(ImportFolder, Path.GetFileName(arg)))
-                                file.CopyTo(download.GetStream())
-                            End Using
-                            data.Stop()
-                            writer.WriteLine("226 sent")
-                        Case "QUIT" : writer.WriteLine("221 bye") : Exit Do
-                        Case Else : writer.WriteLine("200 ok")
-                    End Select
-                Loop
-            End Using
-            conn.Close()
-        End Sub
-
+        ' the server runs on with the database
         Public Sub Dispose() Implements IDisposable.Dispose
-            _listener.Stop()
         End Sub
     End Class
 
@@ -171,13 +125,13 @@ Public Class AdminUtilitiesTests
         Using ftp As New FtpReceiver()
             Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
             Try
-                ' Create User: a new user with the SMS Setting role ticked.
+                ' Create User: a new user of the level Add offers (MAKER) with the SMS Setting role ticked; the role
+                ' file goes through the FTP server into the import folder.
                 Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
                 LoginTests.Answering(Sub() Toolbar(user, "Add"))
                 CType(Member(user, "ctxtUserName"), Control).Text = "H21USER"
-                CType(Member(user, "ccboUserLevel"), Control).Text = "U"
-                CType(Member(user, "ctxtPassword"), Control).Text = "Pass1234"
-                CType(Member(user, "ctxtReEnterPassword"), Control).Text = "Pass1234"
+                CType(Member(user, "ctxtPassword"), Control).Text = "pass@1234"
+                CType(Member(user, "ctxtReEnterPassword"), Control).Text = "pass@1234"
                 CType(Member(user, "ctxtuseremail"), Control).Text = "h21user@ccm.example.com"
                 CType(Member(user, "chkCCMAdminRole"), DevExpress.XtraEditors.CheckEdit).Checked = False
                 Dim roles = CType(Member(user, "moRolesLookUp"), DataTable)
@@ -201,7 +155,7 @@ Public Class AdminUtilitiesTests
             End Try
 
             ' The new user logs in and sees SMS Setting, and not Create User.
-            Dim own = LoggedInMenu("H21USER", "Pass1234")
+            Dim own = LoggedInMenu("H21USER", "pass@1234")
             Try
                 Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Always, CType(Member(own, "mnuSMSSetting"), DevExpress.XtraBars.BarItem).Visibility)
                 Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, CType(Member(own, "mnUser"), DevExpress.XtraBars.BarItem).Visibility)
@@ -860,36 +814,38 @@ Public Class AdminUtilitiesTests
 
     <Fact>
     Public Sub CheckUpdatesDownloadsTheUpdateOnlyWithTheFtpTransferRole()
-        ' The download asks the FTP host of the parameters (port 21: it names none) for ccmupdate.zip.
-        Using ftp As New FtpReceiver(), host As New FtpReceiver(21)
-            File.WriteAllText(Path.Combine(ImportFolder, "ccmupdate.zip"), "h21 update")
-            Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
-            Try
-                Dim screen = Open(Of WindowsApplication1.frmCheckUpdates)(menu, "mnucheckupdates")
-                CType(Member(screen, "nchkAgreement"), DevExpress.XtraEditors.CheckEdit).Checked = True
-                Dim download = CType(Member(screen, "cmdDownload"), DevExpress.XtraEditors.SimpleButton)
-                Assert.Contains("FTP Transfer Role not given to user", AnsweringYes(Sub() download.PerformClick()))
+        ' The download asks the parameters' FTP host for ccmupdate.zip on the port its URL names, none (21): a host that
+        ' names the served FTP server's port, with no port of its own, takes it there, and the uploads too.
+        File.WriteAllText(Path.Combine(ImportFolder, "ccmupdate.zip"), "h21 update")
+        LoggedInMenu("CCMADMIN", "Ccm12345").Dispose()
+        ReportsTests.Execute("UPDATE tblparameter SET chostname = 'ftp://127.0.0.1:2121/', nportnumber = 0")
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim screen = Open(Of WindowsApplication1.frmCheckUpdates)(menu, "mnucheckupdates")
+            CType(Member(screen, "nchkAgreement"), DevExpress.XtraEditors.CheckEdit).Checked = True
+            Dim download = CType(Member(screen, "cmdDownload"), DevExpress.XtraEditors.SimpleButton)
+            Assert.Contains("FTP Transfer Role not given to user", AnsweringYes(Sub() download.PerformClick()))
 
-                ' Userwise Roles gives CCMADMIN the FTP transfer role.
-                Dim role = Open(Of WindowsApplication1.FrmUserRole)(menu, "mnuuserrole")
-                CType(Member(role, "leUserRole"), DevExpress.XtraEditors.LookUpEdit).EditValue = "FTPTRANSFER"
-                LoginTests.Answering(Sub() Toolbar(role, "Edit"))
-                CType(Member(role, "mouserrole"), DataTable).Select("coperator = 'CCMADMIN'").Single()("NSELECTED") = 1
-                Assert.Contains("Roles Saved Successfully", AnsweringYes(Sub() Toolbar(role, "Save")))
+            ' Userwise Roles gives CCMADMIN the FTP transfer role.
+            Dim role = Open(Of WindowsApplication1.FrmUserRole)(menu, "mnuuserrole")
+            CType(Member(role, "leUserRole"), DevExpress.XtraEditors.LookUpEdit).EditValue = "FTPTRANSFER"
+            LoginTests.Answering(Sub() Toolbar(role, "Edit"))
+            CType(Member(role, "mouserrole"), DataTable).Select("coperator = 'CCMADMIN'").Single()("NSELECTED") = 1
+            Assert.Contains("Roles Saved Successfully", AnsweringYes(Sub() Toolbar(role, "Save")))
 
-                ' The save dialog offers ccmupdate.zip in the current folder.
-                File.Delete("ccmupdate.zip")
-                Dim shown = AnsweringYes(Sub() download.PerformClick(), "ccmupdate.zip")
-                Dim saved = shown.Single(Function(m) m.StartsWith("File is downloaded To ")).Substring("File is downloaded To ".Length)
-                Assert.Equal("h21 update", File.ReadAllText(saved))
-                File.Delete(saved)
-            Finally
-                For Each f In menu.MdiChildren
-                    f.Dispose()
-                Next
-                menu.Dispose()
-            End Try
-        End Using
+            ' The save dialog offers ccmupdate.zip in the current folder.
+            File.Delete("ccmupdate.zip")
+            Dim shown = AnsweringYes(Sub() download.PerformClick(), "ccmupdate.zip")
+            Dim saved = shown.Single(Function(m) m.StartsWith("File is downloaded To ")).Substring("File is downloaded To ".Length)
+            Assert.Equal("h21 update", File.ReadAllText(saved))
+            File.Delete(saved)
+        Finally
+            ReportsTests.Execute("UPDATE tblparameter SET chostname = 'ftp://127.0.0.1/', nportnumber = 2121")
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
     End Sub
 
     <Fact>
