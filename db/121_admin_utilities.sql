@@ -28,21 +28,41 @@ INSERT INTO zensatro.tblcmroleslookup (nroleindex, crolecode, croledescription, 
 (8, 'FTPTRANSFER', 'FTP Transfer (Check Updates download)', 471, 'ADD'),
 (9, 'COMPPARAMETEREDIT', 'Company Parameter Edit', 439, 'EDIT');
 
+CREATE FUNCTION zensatro.make_listed_role(rolename varchar) RETURNS void
+LANGUAGE plpgsql AS $$
+DECLARE s text;
+BEGIN
+  -- made afresh, as the database is: no grant of an earlier database stays
+  EXECUTE format('DROP ROLE IF EXISTS %I', rolename);
+  EXECUTE format('CREATE ROLE %I NOLOGIN', rolename);
+  -- as the program's roles carry its tables' grants, a user holding one reads and writes them, and those of the
+  -- schemas that its links (table@link) reach
+  FOREACH s IN ARRAY ARRAY['zensatro', 'ldbo', 'dpcdsl', 'dpnsdl', 'ldmdm'] LOOP
+    EXECUTE format('GRANT USAGE ON SCHEMA %I TO %I', s, rolename);
+    EXECUTE format('GRANT ALL ON ALL TABLES IN SCHEMA %I TO %I', s, rolename);
+    EXECUTE format('GRANT ALL ON ALL SEQUENCES IN SCHEMA %I TO %I', s, rolename);
+    EXECUTE format('ALTER DEFAULT PRIVILEGES IN SCHEMA %I GRANT ALL ON TABLES TO %I', s, rolename);
+    EXECUTE format('ALTER DEFAULT PRIVILEGES IN SCHEMA %I GRANT ALL ON SEQUENCES TO %I', s, rolename);
+  END LOOP;
+END $$;
+
 DO $$
 DECLARE r record;
 BEGIN
   FOR r IN SELECT lower(crolecode) AS rolename FROM zensatro.tblcmroleslookup LOOP
-    -- made afresh, as the database is: no grant of an earlier database stays
-    EXECUTE format('DROP ROLE IF EXISTS %I', r.rolename);
-    EXECUTE format('CREATE ROLE %I NOLOGIN', r.rolename);
-    -- as the program's roles carry its tables' grants, a user holding one reads and writes them
-    EXECUTE format('GRANT USAGE ON SCHEMA zensatro TO %I', r.rolename);
-    EXECUTE format('GRANT ALL ON ALL TABLES IN SCHEMA zensatro TO %I', r.rolename);
-    EXECUTE format('GRANT ALL ON ALL SEQUENCES IN SCHEMA zensatro TO %I', r.rolename);
-    EXECUTE format('ALTER DEFAULT PRIVILEGES IN SCHEMA zensatro GRANT ALL ON TABLES TO %I', r.rolename);
-    EXECUTE format('ALTER DEFAULT PRIVILEGES IN SCHEMA zensatro GRANT ALL ON SEQUENCES TO %I', r.rolename);
+    PERFORM zensatro.make_listed_role(r.rolename);
   END LOOP;
 END $$;
+
+-- The roles that later files list are made as they are listed, so that Create User and Userwise Roles grant them too.
+CREATE FUNCTION zensatro.make_role_listed() RETURNS trigger
+LANGUAGE plpgsql AS $$
+BEGIN
+  PERFORM zensatro.make_listed_role(lower(NEW.crolecode));
+  RETURN NULL;
+END $$;
+CREATE TRIGGER tblcmroleslookup_role AFTER INSERT ON zensatro.tblcmroleslookup
+  FOR EACH ROW EXECUTE FUNCTION zensatro.make_role_listed();
 
 -- The lines of a CSV file in the import folder, each split at its commas (the byte-order mark that the
 -- client's default encoding writes first is dropped).
@@ -142,8 +162,8 @@ BEGIN
   oresult := '99Menu Rights Saved Successfully';
 END $$;
 
--- The FTP host (Company Parameter) that the screens send their files to: this machine; an FTP server on port
--- 2121 that stores them in the import folder (/tmp/ccm/utl_file) completes the route.
+-- The FTP host (Company Parameter) that the screens send their files to: this machine's FTP server on port 2121
+-- (db/proftpd.conf, started by db/start.sh), which stores them in the import folder (/tmp/ccm/utl_file).
 UPDATE zensatro.tblparameter SET chostname = 'ftp://127.0.0.1/', nportnumber = 2121, cloginuser = 'ccm', cloginpassword = 'ccm';
 
 -- frmwatermark: the report watermark it edits, stored as the file its print preview saves, with the user who stored it.
