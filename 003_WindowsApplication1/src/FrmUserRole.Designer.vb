@@ -300,8 +300,8 @@ Partial Class FrmUserRole
         Me.coperator.AppearanceHeader.Options.UseFont = True
         Me.coperator.AppearanceHeader.Options.UseTextOptions = True
         Me.coperator.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.coperator.Caption = "Module Name"
-        Me.coperator.FieldName = "modulename"
+        Me.coperator.Caption = "Operator"
+        Me.coperator.FieldName = "COPERATOR"
         Me.coperator.Name = "coperator"
         Me.coperator.OptionsColumn.AllowSize = False
         Me.coperator.OptionsFilter.AllowFilter = False
