@@ -803,6 +803,8 @@ Namespace DevExpress.XtraTreeList
                 Dim typed = TryCast(rows, ITypedList)
                 If typed IsNot Nothing AndAlso Columns.Count = 0 Then
                     For Each p As PropertyDescriptor In typed.GetItemProperties(Nothing)
+                        ' the key and parent fields arrange the tree: they get no column of their own
+                        If String.Equals(p.Name, KeyFieldName, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(p.Name, ParentFieldName, StringComparison.OrdinalIgnoreCase) Then Continue For
                         Columns.Add(New Columns.TreeListColumn With {.FieldName = p.Name, .Caption = p.Name, .Name = p.Name})
                     Next
                 End If
