@@ -32,7 +32,8 @@ fi
 # utl_file_dir of v$parameter (020_dictionary.sql): where the database's file exports go.
 mkdir -p /tmp/ccm/utl_file && chmod 1777 /tmp/ccm /tmp/ccm/utl_file
 # The FTP server of the company parameters (user ccm, ftpd.passwd) keeps what it is sent in that folder.
-$SUDO mkdir -p -m 755 /tmp/ccm/ftpd
+# Its transfer log (which the tests read) is there before the first transfer.
+$SUDO mkdir -p -m 755 /tmp/ccm/ftpd && $SUDO touch /tmp/ccm/ftpd/xferlog
 if ! (exec 3<>/dev/tcp/127.0.0.1/2121) 2>/dev/null; then
   $SUDO env CCM_FTP_USERS="$PWD/ftpd.passwd" proftpd -c "$PWD/proftpd.conf"
 fi
