@@ -96,8 +96,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                                               If Not c.Cancel Then RaiseEvent ShownEditor(Me, EventArgs.Empty)
                                           End Sub
             AddHandler Dgv.CellEndEdit, Sub() RaiseEvent HiddenEditor(Me, EventArgs.Empty)
-            AddHandler Dgv.CellMouseDown, Sub() ApplyEditable()
-            AddHandler Dgv.CellEnter, Sub() ApplyEditable()
             AddHandler Dgv.CellValidating, AddressOf DgvCellValidating
             AddHandler Dgv.RowValidating, AddressOf DgvRowValidating
             AddHandler Dgv.SelectionChanged, Sub()
@@ -182,11 +180,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             If Dgv Is Nothing Then Return
             _syncing = True
             Dgv.Columns.Clear()
+            Dim editable = OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly
             For Each c In Columns.Where(Function(x) x.Visible).OrderBy(Function(x) x.VisibleIndex)
                 Dim col As DataGridViewColumn
                 If TypeOf c.ColumnEdit Is RepositoryItemCheckEdit OrElse (c.ColumnEdit Is Nothing AndAlso FieldType(c.FieldName) Is GetType(Boolean)) Then
                     Dim cb = TryCast(c.ColumnEdit, RepositoryItemCheckEdit)
-                    col = New DataGridViewCheckBoxColumn With {.CellTemplate = New ValueCheckBoxCell, .TrueValue = If(cb?.ValueChecked, True), .FalseValue = If(cb?.ValueUnchecked, False)}
+                    col = New DataGridViewCheckBoxColumn With {.TrueValue = If(cb?.ValueChecked, True), .FalseValue = If(cb?.ValueUnchecked, False)}
                 Else
                     col = New DataGridViewTextBoxColumn()
                 End If
@@ -194,66 +193,18 @@ Namespace DevExpress.XtraGrid.Views.Base
                 col.HeaderText = c.GetCaption
                 col.Name = If(c.Name <> "", c.Name, c.FieldName)
                 col.Width = Math.Max(20, c.Width)
+                col.ReadOnly = Not editable OrElse Not c.OptionsColumn.AllowEdit OrElse c.OptionsColumn.ReadOnly
                 col.Tag = c
                 If c.SortOrder <> ColumnSortOrder.None Then col.SortMode = DataGridViewColumnSortMode.Automatic
                 Dgv.Columns.Add(col)
             Next
-            ApplyEditable()
+            Dgv.ReadOnly = Not editable
             Dgv.MultiSelect = OptionsSelection.MultiSelect
             Dgv.ColumnHeadersVisible = OptionsView.ShowColumnHeaders
             Dgv.RowHeadersVisible = OptionsView.ShowIndicator
             Dgv.AutoSizeColumnsMode = If(OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
             _syncing = False
         End Sub
-
-        ''' <summary>Locks the grid and its columns as the view's and columns' options say; read again as a cell is
-        ''' entered or clicked, as a screen's Edit unlocks its grid after the columns were shown.</summary>
-        Private Sub ApplyEditable()
-            Dim editable = OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly
-            Dgv.ReadOnly = Not editable
-            For Each col As DataGridViewColumn In Dgv.Columns
-                Dim c = TryCast(col.Tag, GridColumn)
-                If c IsNot Nothing Then col.ReadOnly = Not editable OrElse Not c.OptionsColumn.AllowEdit OrElse c.OptionsColumn.ReadOnly
-            Next
-        End Sub
-
-        ''' <summary>A check box cell that ticks its column's TrueValue: Mono's cell draws and toggles by Boolean and
-        ''' CheckState values only, so while it does, its value is read as whether it is the TrueValue.</summary>
-        Private Class ValueCheckBoxCell
-            Inherits DataGridViewCheckBoxCell
-            Private _asTicked As Boolean
-
-            Protected Overrides Function GetValue(rowIndex As Integer) As Object
-                Dim v = MyBase.GetValue(rowIndex)
-                If Not _asTicked OrElse TypeOf v Is Boolean OrElse TypeOf v Is CheckState Then Return v
-                Return ListSource.SameValue(v, TrueValue)
-            End Function
-
-            Private Sub AsTicked(action As Action)
-                _asTicked = True
-                Try
-                    action()
-                Finally
-                    _asTicked = False
-                End Try
-            End Sub
-
-            Protected Overrides Sub Paint(graphics As Graphics, clipBounds As Rectangle, cellBounds As Rectangle, rowIndex As Integer, elementState As DataGridViewElementStates, value As Object, formattedValue As Object, errorText As String, cellStyle As DataGridViewCellStyle, advancedBorderStyle As DataGridViewAdvancedBorderStyle, paintParts As DataGridViewPaintParts)
-                AsTicked(Sub() MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts))
-            End Sub
-
-            Protected Overrides Sub OnContentClick(e As DataGridViewCellEventArgs)
-                AsTicked(Sub() MyBase.OnContentClick(e))
-            End Sub
-
-            Protected Overrides Sub OnKeyUp(e As KeyEventArgs, rowIndex As Integer)
-                AsTicked(Sub() MyBase.OnKeyUp(e, rowIndex))
-            End Sub
-
-            Public Overrides Sub PrepareEditingCellForEdit(selectAll As Boolean)
-                AsTicked(Sub() MyBase.PrepareEditingCellForEdit(selectAll))
-            End Sub
-        End Class
 
         Private Function ColumnOf(index As Integer) As GridColumn
             If Dgv Is Nothing OrElse index < 0 OrElse index >= Dgv.Columns.Count Then Return Nothing
