@@ -248,10 +248,30 @@ Namespace DevExpress.XtraGrid.Columns
         Right
     End Enum
 
+    ''' <summary>A column's options; its cells follow AllowEdit and ReadOnly whenever they are set.</summary>
     Public Class OptionsColumn
-        Public Property AllowEdit As Boolean = True
+        Private _allowEdit As Boolean = True
+        Private _readOnly As Boolean
+        Friend Column As GridColumn
+        Public Property AllowEdit As Boolean
+            Get
+                Return _allowEdit
+            End Get
+            Set(value As Boolean)
+                _allowEdit = value
+                Column?.View?.ApplyEditOptions()
+            End Set
+        End Property
         Public Property AllowFocus As Boolean = True
         Public Property [ReadOnly] As Boolean
+            Get
+                Return _readOnly
+            End Get
+            Set(value As Boolean)
+                _readOnly = value
+                Column?.View?.ApplyEditOptions()
+            End Set
+        End Property
         Public Property AllowSort As DefaultBoolean
         Public Property AllowMove As Boolean = True
         Public Property AllowSize As Boolean = True
@@ -323,7 +343,18 @@ Namespace DevExpress.XtraGrid.Columns
         Public ReadOnly Property Summary As New GridColumnSummaryItemCollection
         Public ReadOnly Property SummaryItem As New GridColumnSummaryItem
         Public Property Name As String = ""
+        Private _columnEdit As RepositoryItem
+        ''' <summary>The column's in-cell editor; a new one redraws the view's columns (a check editor shows check cells).</summary>
         Public Property ColumnEdit As RepositoryItem
+            Get
+                Return _columnEdit
+            End Get
+            Set(value As RepositoryItem)
+                If value Is _columnEdit Then Return
+                _columnEdit = value
+                View?.ColumnsChanged()
+            End Set
+        End Property
         Public Property Tag As Object
         Public Property ToolTip As String
         Public Property UnboundType As UnboundColumnType
@@ -338,6 +369,7 @@ Namespace DevExpress.XtraGrid.Columns
         Public ReadOnly Property OptionsEditForm As New Views.Grid.OptionsEditForm
 
         Public Sub New()
+            OptionsColumn.Column = Me
         End Sub
 
         Public Property FieldName As String

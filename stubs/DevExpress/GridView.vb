@@ -56,6 +56,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub New()
             Columns.View = Me
             SortInfo.View = Me
+            OptionsBehavior.View = Me
         End Sub
 
         ''' <summary>The rows as the grid shows them.</summary>
@@ -83,13 +84,20 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Overrides Sub Attach(grid As GridControl)
             If Dgv IsNot Nothing Then Return
-            Dgv = New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .AllowUserToAddRows = False,
-                .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .BackgroundColor = SystemColors.Window}
+            Dgv = New ViewDataGrid With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .AllowUserToAddRows = False,
+                .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .BackgroundColor = SystemColors.Window,
+                .KeyHandler = AddressOf RaiseKeyDown}
             grid.Controls.Add(Dgv)
             AddHandler Dgv.CurrentCellChanged, AddressOf DgvCurrentCellChanged
             AddHandler Dgv.CellFormatting, AddressOf DgvCellFormatting
-            AddHandler Dgv.CellValueChanged, Sub(s, e) If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then OnCellValueChanged(e.RowIndex, ColumnOf(e.ColumnIndex), Dgv(e.ColumnIndex, e.RowIndex).Value)
+            AddHandler Dgv.CellValueChanged, Sub(s, e)
+                                                 If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+                                                 ' A check cell shows a tick; the field holds the editor's value.
+                                                 Dim cell = Dgv(e.ColumnIndex, e.RowIndex)
+                                                 OnCellValueChanged(e.RowIndex, ColumnOf(e.ColumnIndex), If(TypeOf cell Is GridCheckCell, GetRowCellValue(e.RowIndex, ColumnOf(e.ColumnIndex)), cell.Value))
+                                             End Sub
             AddHandler Dgv.CellBeginEdit, Sub(s, e)
+                                              If Not CanEdit(ColumnOf(e.ColumnIndex)) Then e.Cancel = True : Return
                                               Dim c As New CancelEventArgs
                                               RaiseEvent ShowingEditor(Me, c)
                                               e.Cancel = c.Cancel
@@ -120,7 +128,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler Dgv.MouseLeave, Sub(s, e) RaiseMouseLeave(e)
             AddHandler Dgv.GotFocus, Sub(s, e) RaiseGotFocus(e)
             AddHandler Dgv.LostFocus, Sub(s, e) RaiseLostFocus(e)
-            AddHandler Dgv.CellMouseClick, Sub(s, e) OnCellMouseClick(e)
+            AddHandler Dgv.CellMouseClick, Sub(s, e)
+                                               OnCellMouseClick(e)
+                                               ' A click on an editable cell opens its editor (a check cell ticks itself).
+                                               Dim cell = Dgv.CurrentCell
+                                               If e.Button = MouseButtons.Left AndAlso cell IsNot Nothing AndAlso cell.RowIndex = e.RowIndex AndAlso cell.ColumnIndex = e.ColumnIndex AndAlso
+                                                   Not cell.ReadOnly AndAlso Not Dgv.IsCurrentCellInEditMode AndAlso Not TypeOf cell Is DataGridViewCheckBoxCell Then Dgv.BeginEdit(True)
+                                           End Sub
             OnDataSourceChanged()
         End Sub
 
@@ -180,12 +194,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             If Dgv Is Nothing Then Return
             _syncing = True
             Dgv.Columns.Clear()
-            Dim editable = OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly
             For Each c In Columns.Where(Function(x) x.Visible).OrderBy(Function(x) x.VisibleIndex)
                 Dim col As DataGridViewColumn
                 If TypeOf c.ColumnEdit Is RepositoryItemCheckEdit OrElse (c.ColumnEdit Is Nothing AndAlso FieldType(c.FieldName) Is GetType(Boolean)) Then
-                    Dim cb = TryCast(c.ColumnEdit, RepositoryItemCheckEdit)
-                    col = New DataGridViewCheckBoxColumn With {.TrueValue = If(cb?.ValueChecked, True), .FalseValue = If(cb?.ValueUnchecked, False)}
+                    col = New DataGridViewCheckBoxColumn With {.CellTemplate = New GridCheckCell}
                 Else
                     col = New DataGridViewTextBoxColumn()
                 End If
@@ -193,17 +205,33 @@ Namespace DevExpress.XtraGrid.Views.Base
                 col.HeaderText = c.GetCaption
                 col.Name = If(c.Name <> "", c.Name, c.FieldName)
                 col.Width = Math.Max(20, c.Width)
-                col.ReadOnly = Not editable OrElse Not c.OptionsColumn.AllowEdit OrElse c.OptionsColumn.ReadOnly
                 col.Tag = c
                 If c.SortOrder <> ColumnSortOrder.None Then col.SortMode = DataGridViewColumnSortMode.Automatic
                 Dgv.Columns.Add(col)
             Next
-            Dgv.ReadOnly = Not editable
+            ApplyEditOptions()
             Dgv.MultiSelect = OptionsSelection.MultiSelect
             Dgv.ColumnHeadersVisible = OptionsView.ShowColumnHeaders
             Dgv.RowHeadersVisible = OptionsView.ShowIndicator
             Dgv.AutoSizeColumnsMode = If(OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
             _syncing = False
+        End Sub
+
+        ''' <summary>Whether a user may change the column's cells now: the view is editable and the column and its editor allow it.</summary>
+        Friend Function CanEdit(c As GridColumn) As Boolean
+            Return c IsNot Nothing AndAlso OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly AndAlso c.OptionsColumn.AllowEdit AndAlso
+                Not c.OptionsColumn.ReadOnly AndAlso Not (c.ColumnEdit IsNot Nothing AndAlso c.ColumnEdit.ReadOnly)
+        End Function
+
+        ''' <summary>Makes the shown columns read-only or editable as the view's and each column's options are now; called again whenever they change.</summary>
+        Friend Sub ApplyEditOptions()
+            If Dgv Is Nothing Then Return
+            Dim editable = OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly
+            If Dgv.IsCurrentCellInEditMode AndAlso Not CanEdit(ColumnOf(Dgv.CurrentCell.ColumnIndex)) Then Dgv.EndEdit()
+            Dgv.ReadOnly = Not editable
+            For Each col As DataGridViewColumn In Dgv.Columns
+                col.ReadOnly = Not CanEdit(TryCast(col.Tag, GridColumn))
+            Next
         End Sub
 
         Private Function ColumnOf(index As Integer) As GridColumn
@@ -619,7 +647,10 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         Public Sub HideEditor()
-            If Dgv IsNot Nothing Then Dgv.CancelEdit()
+            If Dgv Is Nothing OrElse Not Dgv.IsCurrentCellInEditMode Then Return
+            Dim focused = Dgv.ContainsFocus
+            Dgv.CancelEdit()
+            If focused Then Dgv.Focus()
         End Sub
 
         Public ReadOnly Property IsEditing As Boolean
@@ -1215,6 +1246,80 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Function CreateExportLink(provider As Global.DevExpress.XtraExport.IExportProvider) As Global.DevExpress.XtraGrid.Export.BaseExportLink
             Return New Global.DevExpress.XtraGrid.Export.GridViewExportLink(Me, provider)
         End Function
+    End Class
+
+    ''' <summary>The data grid view that draws a column view. Enter opens the focused cell's editor or closes the open one, posting its
+    ''' value, and does not move to the next row; the keys a cell's editor leaves to the grid (Enter, Tab, Escape, the arrows at its
+    ''' ends) reach the view's KeyDown first, as they do in the grid's views.</summary>
+    Friend Class ViewDataGrid
+        Inherits DataGridView
+        Friend KeyHandler As Action(Of KeyEventArgs)
+
+        ''' <summary>Tab and Escape pressed on the grid come here, not to KeyDown.</summary>
+        Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
+            Dim code = keyData And Keys.KeyCode
+            If Not IsCurrentCellInEditMode AndAlso (code = Keys.Tab OrElse code = Keys.Escape) Then
+                Dim e As New KeyEventArgs(keyData)
+                KeyHandler?.Invoke(e)
+                If e.Handled Then Return True
+            End If
+            Return MyBase.ProcessDialogKey(keyData)
+        End Function
+
+        Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+            Dim editing = IsCurrentCellInEditMode
+            If editing AndAlso EditingControl IsNot Nothing Then
+                KeyHandler?.Invoke(e)
+                If e.Handled Then Return True
+            End If
+            If e.KeyData = Keys.Escape AndAlso editing Then
+                ' Escape drops the editor's text; the cell keeps the focus, so F2 or typing opens it again.
+                Dim done = MyBase.ProcessDataGridViewKey(e)
+                Focus()
+                Return done
+            End If
+            If e.KeyData <> Keys.Enter Then Return MyBase.ProcessDataGridViewKey(e)
+            If editing Then
+                If IsCurrentCellInEditMode Then EndEdit()
+            ElseIf CurrentCell IsNot Nothing AndAlso Not CurrentCell.ReadOnly Then
+                BeginEdit(True)
+            End If
+            Return True
+        End Function
+    End Class
+
+    ''' <summary>A check cell: ticked where its field holds the column editor's ValueChecked (compared as text, whatever the field's
+    ''' type), and a click or Space (the grid's content click) writes ValueChecked or ValueUnchecked into the field at once, as
+    ''' the editor's values are then.</summary>
+    Friend Class GridCheckCell
+        Inherits DataGridViewCheckBoxCell
+
+        Private Function CheckValue(ticked As Boolean) As Object
+            Dim cb = TryCast(TryCast(OwningColumn?.Tag, GridColumn)?.ColumnEdit, RepositoryItemCheckEdit)
+            If cb Is Nothing Then Return ticked
+            Return If(ticked, cb.ValueChecked, cb.ValueUnchecked)
+        End Function
+
+        Protected Overrides Function GetValue(rowIndex As Integer) As Object
+            Dim v = MyBase.GetValue(rowIndex)
+            If TypeOf v Is Boolean OrElse TypeOf v Is CheckState Then Return v
+            Return ListSource.SameValue(v, CheckValue(True))
+        End Function
+
+        Public Overrides Function ParseFormattedValue(formattedValue As Object, cellStyle As DataGridViewCellStyle, formattedValueTypeConverter As TypeConverter, valueTypeConverter As TypeConverter) As Object
+            If TypeOf formattedValue Is CheckState Then Return CheckValue(DirectCast(formattedValue, CheckState) = CheckState.Checked)
+            If TypeOf formattedValue Is Boolean Then Return CheckValue(CBool(formattedValue))
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+        End Function
+
+        ''' <summary>Ticks or clears the cell through its editor (which ShowingEditor may refuse) and posts the value.</summary>
+        Protected Overrides Sub OnContentClick(e As DataGridViewCellEventArgs)
+            Dim grid = DataGridView
+            If grid Is Nothing OrElse [ReadOnly] Then Return
+            If Not IsInEditMode AndAlso Not grid.BeginEdit(False) Then Return
+            MyBase.OnContentClick(e)
+            grid.EndEdit()
+        End Sub
     End Class
 
     Public Class CustomFilterDialogEventArgs

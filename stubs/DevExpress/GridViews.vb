@@ -178,9 +178,29 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property Handled As Boolean
     End Class
 
+    ''' <summary>A view's behaviour; its cells follow Editable and ReadOnly whenever they are set.</summary>
     Public Class ColumnViewOptionsBehavior
-        Public Property Editable As Boolean = True
+        Private _editable As Boolean = True
+        Private _readOnly As Boolean
+        Friend View As ColumnView
+        Public Property Editable As Boolean
+            Get
+                Return _editable
+            End Get
+            Set(value As Boolean)
+                _editable = value
+                View?.ApplyEditOptions()
+            End Set
+        End Property
         Public Property [ReadOnly] As Boolean
+            Get
+                Return _readOnly
+            End Get
+            Set(value As Boolean)
+                _readOnly = value
+                View?.ApplyEditOptions()
+            End Set
+        End Property
         Public Property AllowAddRows As DefaultBoolean
         Public Property AllowDeleteRows As DefaultBoolean
         Public Property FocusLeaveOnTab As Boolean

@@ -18,7 +18,7 @@ Public Class CompanyMastersTests
     Private Shared Sub Tick(screen As Form, gridView As String, firmColumn As String, tickColumn As String, ParamArray firms As String())
         Dim view As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, gridView)
         For r = 0 To view.RowCount - 1
-            If firms.Contains(CStr(view.GetRowCellValue(r, firmColumn)).Trim()) Then view.SetRowCellValue(r, tickColumn, 1D)
+            If firms.Contains(CStr(view.GetRowCellValue(r, firmColumn)).Trim()) Then OtherMastersTests.OnCell(view, r, tickColumn, Nothing, Keys.Space)
         Next
     End Sub
 

@@ -255,7 +255,8 @@ Public Class LdBrokerageTests
         End Using
     End Sub
 
-    ''' <summary>Opens the carry forward brokerage from its menu item, adds a code with a slab for two firms, modifies and deletes it.</summary>
+    ''' <summary>Opens the carry forward brokerage from its menu item, adds a code with a slab typed into its grid for two firms,
+    ''' modifies and deletes it.</summary>
     Private Shared Sub CarryForwardAddedModifiedAndDeleted()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
@@ -273,8 +274,8 @@ Public Class LdBrokerageTests
                                          name.Text = "CARRY ONE"
                                          Field(Of DevExpress.XtraEditors.TextEdit)(screen, "dtxtMinBrok").Text = "5"
                                          Dim slabs = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCarrybrokslab")
-                                         slabs.SetRowCellValue(0, "NENDRS", 99999)
-                                         slabs.SetRowCellValue(0, "NBROKRATE", 0.5)
+                                         OtherMastersTests.OnCell(slabs, 0, "NENDRS", "99999", Keys.Tab)
+                                         OtherMastersTests.OnCell(slabs, 0, "NBROKRATE", "0.5", Keys.Tab)
                                          Click(manager, "Save")
                                      End Sub)
             Assert.Contains("Record Saved Successfully", shown)

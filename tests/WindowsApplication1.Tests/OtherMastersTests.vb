@@ -461,6 +461,27 @@ Public Class OtherMastersTests
         Return CType(Member(screen, name), T)
     End Function
 
+    ''' <summary>Works a grid's cell as the user does, through the grid shown: focuses the cell, opens its editor with F2 and
+    ''' types the text given, then presses the keys (Space ticks a check cell; Enter or Tab leaves the editor).</summary>
+    Friend Shared Sub OnCell(view As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer, field As String, text As String, ParamArray strokes As Keys())
+        Dim shown = view.GridControl.Controls.OfType(Of DataGridView)().Single()
+        shown.CurrentCell = shown.Rows(row).Cells.Cast(Of DataGridViewCell)().Single(Function(c) String.Equals(c.OwningColumn.DataPropertyName, field, StringComparison.OrdinalIgnoreCase))
+        ' A key goes to the grid as a dialog key first (Tab, Enter in an editor, Escape) and else to its KeyDown.
+        Dim press = Sub(k As Keys)
+                        If Not CBool(GetType(DataGridView).GetMethod("ProcessDialogKey", Any).Invoke(shown, {k})) Then
+                            GetType(DataGridView).GetMethod("OnKeyDown", Any).Invoke(shown, {New KeyEventArgs(k)})
+                        End If
+                    End Sub
+        If text IsNot Nothing Then
+            press(Keys.F2)
+            Assert.True(shown.EditingControl IsNot Nothing, field & " takes no typing")
+            shown.EditingControl.Text = text
+        End If
+        For Each k In strokes
+            press(k)
+        Next
+    End Sub
+
     Friend Shared Function Press(screen As Form, button As String, Optional file As String = Nothing, Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
         Return Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, button).PerformClick(), answer, file:=file)
     End Function

@@ -89,12 +89,11 @@ Public Class ReportsTests
     Public Sub ClientMasterReportListsTheTickedColumnsAndPrintsThem()
         Using menu = LoggedInMenu()
             Dim screen = Open(Of WindowsApplication1.frmComRptClmast)(menu, "mnurptClmast")
-            ' The LD columns of tblColumns, as the user ticks them and names their headings.
+            ' The LD columns of tblColumns, as the user ticks them; Tab on a ticked row heads its column with its whole caption.
             Dim ld = CType(Member(screen, "grVwLdBack"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Equal(2, ld.RowCount)
             For r = 0 To ld.RowCount - 1
-                ld.SetRowCellValue(r, "NLDSELECT", 1)
-                ld.SetRowCellValue(r, "CLDCAPTION", ld.GetRowCellValue(r, "CLDCONTROLCAPTION"))
+                OtherMastersTests.OnCell(ld, r, "NLDSELECT", Nothing, Keys.Space, Keys.Tab)
             Next
             ' Leaving the column tabs lists the ticked columns as sort fields; the user picks the branch.
             Run(screen, "tabMain_Validated", screen, EventArgs.Empty)
