@@ -4,12 +4,8 @@ Imports Xunit
 ' The branch and terminal screens (group B-LD-branch-terminal) as frmMenu opens them for the seeded user after
 ' the HO login, against the local database (db/start.sh, db/119_branch_terminal.sql). Needs an X display.
 Public Class BranchTerminalTests
-    Private Shared Sub LogIn()
-        Using login As New WindowsApplication1.frmLogin()
-            Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
-            Assert.True(ok)
-        End Using
+    Private Shared Sub LogIn(Optional item As String = Nothing)
+        OtherMastersTests.LogIn(item)
     End Sub
 
     ''' <summary>Clicks the menu item as the user does: frmMenu's own handler opens the screen.</summary>
@@ -34,7 +30,7 @@ Public Class BranchTerminalTests
     <InlineData("mnuldrelation", "frmLDRelationshipMaster")>
     <InlineData("mnuNeatTerminalRegistration", "FrmNeatTerminalRegistration")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
-        LogIn()
+        LogIn(item)
         Dim menu As New WindowsApplication1.frmMenu()
         Dim opened As Form = Nothing, wasShown As Boolean
         Dim shown = AnsweringYes(Sub()
@@ -223,7 +219,7 @@ Public Class BranchTerminalTests
     ''' deletes them.</summary>
     <Fact>
     Public Sub CipScoresOfABranchAreSavedModifiedAndDeleted()
-        LogIn()
+        LogIn("mnuCIPScoreBranchMaster")
         CipScoresSavedModifiedAndDeleted()
     End Sub
 

@@ -4,17 +4,9 @@ Imports Xunit
 ' The client brokerage screens (group A2-brokerage-company, its brokerage half) as frmMenu opens them for the seeded
 ' user after the HO login, against the local database (db/start.sh, db/124_client_brokerage.sql). Needs an X display.
 Public Class ClientBrokerageTests
-    Private Shared Sub LogIn(user As String, password As String)
-        Using login As New WindowsApplication1.frmLogin()
-            Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, user, password) AndAlso login.AfterConnectValidate())
-            Assert.True(ok)
-        End Using
-    End Sub
-
     ''' <summary>Logs in, clicks the menu item as the user does (frmMenu's own handler opens the screen) and gives the screen and the messages it showed.</summary>
-    Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String), Optional user As String = "CCMADMIN", Optional password As String = "Ccm12345") As Form
-        LogIn(user, password)
+    Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String), Optional user As String = Nothing, Optional password As String = "Ccm12345") As Form
+        OtherMastersTests.LogIn(item, user, password)
         ClientsInDefaultFirm()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing

@@ -66,7 +66,7 @@ Partial Public Class ClientMasterTests
     ''' to it.</summary>
     <Fact>
     Public Sub ClientMasterKeepsItsTabsWhileMultiDpIsOpen()
-        LogIn()
+        LogIn("mnuViewNSDLMultiDPRec")
         Dim menu As New WindowsApplication1.frmMenu()
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu(menu, "MastInfo", shown)

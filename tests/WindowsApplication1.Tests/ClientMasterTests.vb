@@ -6,12 +6,8 @@ Imports Xunit
 Public Class ClientMasterTests
     Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
 
-    Private Shared Sub LogIn()
-        Using login As New WindowsApplication1.frmLogin()
-            Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
-            Assert.True(ok)
-        End Using
+    Private Shared Sub LogIn(Optional item As String = Nothing)
+        OtherMastersTests.LogIn(item)
     End Sub
 
     Private Shared Function Member(Of T)(owner As Object, name As String) As T
@@ -353,7 +349,7 @@ Public Class ClientMasterTests
     <Fact>
     Public Sub NsdlMultiDpRecordIsFoundCorrectedAndSaved()
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
-            LogIn()
+            LogIn("mnuViewNSDLMultiDPRec")
             Dim menu As New WindowsApplication1.frmMenu()
             Dim shown As List(Of String) = Nothing
             Dim screen As Form = Nothing
@@ -395,7 +391,7 @@ Public Class ClientMasterTests
     ''' <summary>Escape during an edit of an NSDL MultiDP record asks to clear the form; Yes shows the saved record again.</summary>
     <Fact>
     Public Sub NsdlMultiDpEscapeDropsTheEdit()
-        LogIn()
+        LogIn("mnuViewNSDLMultiDPRec")
         Dim menu As New WindowsApplication1.frmMenu()
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu(menu, "mnuViewNSDLMultiDPRec", shown)

@@ -29,7 +29,7 @@ Partial Public Class ClientModificationTests
     <Theory>
     <InlineData("mnuldclbrokchange", "FrmCyteVoforInstclient")>
     Public Sub InstMenuItemOpensItsScreen(item As String, screen As String)
-        Dim menu = InstLoggedInMenu()
+        Dim menu = OtherMastersTests.LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, InstAny).GetValue(menu)
         Try
             Dim shown = LoginTests.Answering(Sub()
@@ -60,7 +60,7 @@ Partial Public Class ClientModificationTests
         Dim button As DevExpress.XtraBars.BarItem = Nothing
         Dim ftp As New AdminUtilitiesTests.FtpReceiver()
         Try
-            menu = InstLoggedInMenu(branch)
+            menu = OtherMastersTests.LoggedInMenu(branch, OtherMastersTests.CompanyShowing("mnuldclbrokchange", branch))
             button = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
             LoginTests.Answering(Sub() button.PerformClick())
             Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "FrmCyteVoforInstclient")
@@ -133,7 +133,7 @@ Partial Public Class ClientModificationTests
         Dim button As DevExpress.XtraBars.BarItem = Nothing
         Dim ftp As New AdminUtilitiesTests.FtpReceiver()
         Try
-            menu = InstLoggedInMenu()
+            menu = OtherMastersTests.LoggedInMenu(company:=OtherMastersTests.CompanyShowing("mnuldclbrokchange"))
             button = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
             LoginTests.Answering(Sub() button.PerformClick())
             Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "FrmCyteVoforInstclient")

@@ -201,18 +201,11 @@ Partial Public Class ClmastModificationTests
         End Try
     End Sub
 
-    ''' <summary>PCR Direct Transfer (for company 0022, whose statuses it offers) lists the scan-verified requests of
+    ''' <summary>PCR Direct Transfer (company 0022's, whose statuses it offers) lists the scan-verified requests of
     ''' the day and moves the ticked one to Received through sp_DirectScanUpdated.</summary>
     <Fact>
     Public Sub PcrDirectTransferMovesATickedRequestToReceived()
-        Dim menu = OtherMastersTests.LoggedInMenu()
-        Dim info As Microsoft.VisualBasic.Collection = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gCompanyinfo").GetValue(Nothing)
-        Dim company = CStr(info(16))
-        Dim entity = Sub(code As String)
-                         info.Remove(16)
-                         If info.Count >= 16 Then info.Add(code, Before:=16) Else info.Add(code)
-                     End Sub
-        entity("0022")
+        Dim menu = OtherMastersTests.LoggedInMenu(company:="0022")
         Dim transfer As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
         Try
             ReportsTests.Execute("insert into tblclmast (ncommonclientnumber, cclientcode, cclientname) values (1312, 'PCR1312', 'PCR TRANSFER CLIENT')")
@@ -234,7 +227,6 @@ Partial Public Class ClmastModificationTests
             Assert.Equal("U", CStr(OtherMastersTests.Rows("select cstatusflag from tblclupdate where ntrannumber = 1312").Rows(0)(0)))
         Finally
             If transfer.Screen IsNot Nothing Then OtherMastersTests.Leave(transfer)
-            entity(company)
             For Each table In {"tblclupdaterequest", "tblclupdate", "tblclmast"}
                 ReportsTests.Execute("delete from " & table & " where ncommonclientnumber = 1312")
             Next

@@ -6,17 +6,9 @@ Imports Xunit
 ' the seeded user after the HO login, against the local database (db/start.sh, db/130_clmast_modification.sql). Needs an
 ' X display.
 Partial Public Class ClmastModificationTests
-    Private Shared Sub LogIn(user As String, password As String)
-        Using login As New WindowsApplication1.frmLogin()
-            Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, user, password) AndAlso login.AfterConnectValidate())
-            Assert.True(ok)
-        End Using
-    End Sub
-
     ''' <summary>Logs in, clicks the menu item as the user does (frmMenu's own handler opens the screen) and gives the screen and the messages it showed.</summary>
     Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String)) As Form
-        LogIn("CCMADMIN", "Ccm12345")
+        OtherMastersTests.LogIn(item)
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
         shown = LoginTests.Answering(Sub()

@@ -65,8 +65,8 @@ Public Class ExportTests
     End Sub
 
     ''' <summary>
-    ''' The KRA exports open only for the companies their handlers list (0014 is one); for the seeded company, 0010,
-    ''' the item does nothing.
+    ''' The KRA exports open only for the companies their handlers list (0002 is one); for the seeded company 0010 the
+    ''' item does nothing.
     ''' </summary>
     <Theory>
     <InlineData("mnukraexportincdslformat", "KRA Details File Export")>
@@ -78,18 +78,13 @@ Public Class ExportTests
         Masters.Doing(Sub() button.PerformClick())
         Assert.True(button.Enabled)
         Assert.DoesNotContain(menu.MdiChildren, Function(f) f.GetType().Name = "frmexpdata" AndAlso Not f.IsDisposed)
-        Dim company As Microsoft.VisualBasic.Collection = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gCompanyinfo").GetValue(Nothing)
-        Dim seeded = CStr(company(16))
-        company.Remove(16) : company.Add("0014", Before:=16)
-        Try
-            Masters.Doing(Sub() button.PerformClick())
-            Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmexpdata" AndAlso Not f.IsDisposed)
-            Assert.False(button.Enabled)
-            Assert.Equal(theOption, CStr(Masters.Member(screen, "pcImpExpOption")))
-            Masters.Leave((screen, button))
-        Finally
-            company.Remove(16) : company.Add(seeded, Before:=16)
-        End Try
+        menu = Masters.LoggedInMenu(company:="0002")
+        button = Masters.Member(menu, item)
+        Masters.Doing(Sub() button.PerformClick())
+        Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmexpdata" AndAlso Not f.IsDisposed)
+        Assert.False(button.Enabled)
+        Assert.Equal(theOption, CStr(Masters.Member(screen, "pcImpExpOption")))
+        Masters.Leave((screen, button))
     End Sub
 
     ''' <summary>

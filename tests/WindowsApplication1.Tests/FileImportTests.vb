@@ -31,7 +31,7 @@ Public Class FileImportTests
 
     ''' <summary>Opens the screen from its menu item as the user does; gives it with the messages it showed, none an error.</summary>
     Private Shared Function OpenFromMenu(item As String, screenName As String, ByRef shown As List(Of String)) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
-        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim menu = OtherMastersTests.LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(menu)
         shown = OtherMastersTests.Doing(Sub() button.PerformClick())
         Assert.DoesNotContain(shown, Function(text) text.Contains("rror"))
@@ -167,7 +167,8 @@ Public Class FileImportTests
             Dim found = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "GrConDalvezoImport").DataSource, DataTable)
             Assert.Equal({"6908001:UN1466:RAVI KUMAR SHARMA:ABCPS1466K"}, found.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r("DATAID"), r("Client Code"), r("Client Name"), r("Pan Number"))).ToArray())
             Dim log = OtherMastersTests.Rows("select user_name, dt_consolited from tblccmdbudet where file_name = 'unlist1466.xml'")
-            Assert.Equal({"CCMADMIN:2"}, log.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+            ' Company 0022's user, whose menu shows the item.
+            Assert.Equal({"CCM0022:2"}, log.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
         Finally
             IO.File.Delete(file)
             OtherMastersTests.Leave(opened)

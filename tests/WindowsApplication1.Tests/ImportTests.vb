@@ -49,7 +49,7 @@ Public Class ImportTests
     <InlineData("mnuImpStampDutyDetails", "Stamp Duty Details Import")>
     <InlineData("mnuImpUTIRelIDBankFile", "Import REL ID/Bank Status File")>
     Public Sub ImportItemOpensTheScreenWithItsOption(item As String, chosen As String)
-        Dim menu = OtherMastersTests.LoggedInMenu()
+        Dim menu = OtherMastersTests.LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
         ' An item's handler disables it, or the item of a kindred import; the test gives them back, as the screen's Close does.
         Dim enabled = OtherMastersTests.Buttons(menu).Where(Function(b) b.Enabled).ToList()
         Dim waiting = Function() Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Where(Function(f) f.Visible).ToList()

@@ -6,12 +6,8 @@ Imports Xunit
 Public Class LdBrokerageTests
     Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
 
-    Private Shared Sub LogIn()
-        Using login As New WindowsApplication1.frmLogin()
-            Dim ok As Boolean
-            LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate())
-            Assert.True(ok)
-        End Using
+    Private Shared Sub LogIn(Optional item As String = Nothing)
+        OtherMastersTests.LogIn(item)
     End Sub
 
     ''' <summary>Clicks the menu item as the user does: frmMenu's own handler opens the screen.</summary>
@@ -39,7 +35,7 @@ Public Class LdBrokerageTests
     <InlineData("mnuclscripbrok", "frmDisplayClScripBrok")>
     <InlineData("mnuldBulkBrokUpdate", "frmLDBulkBrokUpdate")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
-        LogIn()
+        LogIn(item)
         Dim menu As New WindowsApplication1.frmMenu()
         Dim opened As Form = Nothing, wasShown As Boolean
         ' The messages the screens still show on opening (Action Audit, General Module) are closed as the user does.
@@ -181,7 +177,7 @@ Public Class LdBrokerageTests
 
     <Fact>
     Public Sub ProductSchemeIsAddedWithItsPlatformsModifiedAndDeleted()
-        LogIn()
+        LogIn("mnuProductschememaster")
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
         LoginTests.Answering(Sub()
@@ -302,7 +298,7 @@ Public Class LdBrokerageTests
     <Fact>
     Public Sub BrokerageSchemeIsAddedFoundModifiedAndDeleted()
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
-            LogIn()
+            LogIn("mnuBrokSchemeMaster")
             Dim menu As New WindowsApplication1.frmMenu()
             Dim screen As Form = Nothing
             LoginTests.Answering(Sub()

@@ -53,7 +53,7 @@ Public Class LdGeneralMastersTests
     <InlineData("mnuldrefmast", "frmLdReferenceMaster")>
     <InlineData("mnuSetupAccounts", "frmSetupAccounts")>
     Public Sub MenuItemOpensItsScreen(item As String, screen As String)
-        Dim menu = LoggedInMenu()
+        Dim menu = OtherMastersTests.LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
         Try
             Dim shown = LoginTests.Answering(Sub()

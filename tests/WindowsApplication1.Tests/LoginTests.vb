@@ -5,6 +5,7 @@ Imports Xunit
 ' The tests open the program's windows; they run one at a time (Mono's WinForms is not made for windows on two threads).
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 <Assembly: TestFramework("WindowsApplication1.Tests.KeepingTheTestDomain", "WindowsApplication1.Tests")>
+<Assembly: LoginTests.BackInCompany0010>
 
 ''' <summary>
 ''' xunit's own framework, with two guards against Mono's libgdiplus, which is not made for its objects deleted on one
@@ -56,26 +57,21 @@ End Class
 Public Class LoginTests
     Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
 
-    ' The login reads LdMaster.ini and the version of ZENSATRO.EXE beside the running program and under
-    ' CMHOME\ZENSATRO; the test runner is the running program here.
+    Private Shared ReadOnly Built As String = AppDomain.CurrentDomain.BaseDirectory
+    Private Shared Company As String = "0010"
+
+    ' The login reads LdMaster.ini (and, for company 0022, firm.xml) and the version of ZENSATRO.EXE beside the running
+    ' program and under CMHOME\ZENSATRO; the test runner is the running program here.
     Shared Sub New()
         ' The login reads today's date written as dd/MM/yyyy back as a date: the users' short date format.
         Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-GB")
         Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
-        Dim built = AppDomain.CurrentDomain.BaseDirectory
-        ' Other test runs on this machine read these places at the same time: a copy takes its place by a rename, as a
-        ' file half written over crashes Mono's reader of a file's version (FileVersionInfo) in the login.
-        Dim place = Sub(source As String, target As String)
-                        Dim part = target & "." & Process.GetCurrentProcess().Id
-                        File.Copy(source, part, True)
-                        If File.Exists(target) Then File.Replace(part, target, Nothing) Else File.Move(part, target)
-                    End Sub
-        For Each f In {"ZENSATRO.EXE", "LdMaster.ini"}
-            place(Path.Combine(built, f), Path.Combine(Application.StartupPath, f))
+        For Each f In {"ZENSATRO.EXE", "LdMaster.ini", "firm.xml"}
+            Place(Path.Combine(Built, f), Path.Combine(Application.StartupPath, f))
         Next
         Dim home = Path.Combine(Path.GetTempPath(), "cmhome-tests")
         Directory.CreateDirectory(Path.Combine(home, "ZENSATRO"))
-        place(Path.Combine(built, "ZENSATRO.EXE"), Path.Combine(home, "ZENSATRO", "ZENSATRO.EXE"))
+        Place(Path.Combine(Built, "ZENSATRO.EXE"), Path.Combine(home, "ZENSATRO", "ZENSATRO.EXE"))
         Environment.SetEnvironmentVariable("CMHOME", home)
         ' The login makes c:\Temp when Dir does not find it; under Mono Dir looks for it as Temp in a folder "c:".
         Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "c:", "Temp"))
@@ -83,6 +79,41 @@ Public Class LoginTests
         ' while that folder does not exist.
         Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
     End Sub
+
+    ''' <summary>Other test runs on this machine read these places at the same time: a copy takes its place by a rename,
+    ''' as a file half written over crashes Mono's reader of a file's version (FileVersionInfo) in the login.</summary>
+    Private Shared Sub Place(source As String, target As String)
+        Dim part = target & "." & Process.GetCurrentProcess().Id
+        File.Copy(source, part, True)
+        If File.Exists(target) Then File.Replace(part, target, Nothing) Else File.Move(part, target)
+    End Sub
+
+    ''' <summary>The user of a seeded company (db/161_companies.sql): CCMADMIN for 0010, CCM and the code for the others.</summary>
+    Friend Shared Function UserOf(code As String) As String
+        Return If(code = "0010", "CCMADMIN", "CCM" & code)
+    End Function
+
+    ''' <summary>
+    ''' Puts the program where it starts for another seeded company: its LdMaster.ini is that company's (LdMaster.code.ini
+    ''' beside the program), and it has read no company row yet (each login adds one to gCompanyinfo, whose 16th value,
+    ''' the first login's company code, the menu reads) nor shown a menu. The next login, as that company's user, reads it.
+    ''' </summary>
+    Friend Shared Sub StartingAs(code As String)
+        If code = Company Then Return
+        Dim forms = Program.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        forms.GetType().GetProperty("frmMenu").SetValue(forms, Nothing)
+        CType(Global_("gCompanyinfo"), Microsoft.VisualBasic.Collection).Clear()
+        Place(Path.Combine(Built, If(code = "0010", "LdMaster.ini", "LdMaster." & code & ".ini")), Path.Combine(Application.StartupPath, "LdMaster.ini"))
+        Company = code
+    End Sub
+
+    ''' <summary>After each test that logged in to another company, the program starts again as company 0010's.</summary>
+    Public Class BackInCompany0010
+        Inherits Sdk.BeforeAfterTestAttribute
+        Public Overrides Sub After(test As Reflection.MethodInfo)
+            StartingAs("0010")
+        End Sub
+    End Class
 
     ''' <summary>Closes the message boxes the program shows while the action runs and gives their captions.</summary>
     Friend Shared Function Answering(action As Action) As List(Of String)
@@ -141,6 +172,27 @@ Public Class LoginTests
             Assert.Equal("0010", Global_("gCompanyinfo")(16))
             Assert.Equal("CCMADMIN", Global_("gcUserId"))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Each seeded company's user logs in with its LdMaster.ini (db/161_companies.sql): the login reads that company, and
+    ''' its menu shows an item that company 0010's hides (by the company's code, or by a parameter of the company's).
+    ''' </summary>
+    <Theory>
+    <InlineData("0001", "mnuNorbenoCity")>
+    <InlineData("0002", "mnuutibank")>
+    <InlineData("0003", "mnuImpDalvezoXml")>
+    <InlineData("0011", "mnuBrokslabverify")>
+    <InlineData("0016", "mnujrgschmmaster")>
+    <InlineData("0022", "mnuDalvezoPCR")>
+    <InlineData("0035", "mnuclmastmodification")>
+    Public Sub SeededCompanysUserLogsInAndItsMenuShowsItsItems(company As String, item As String)
+        Dim shows = Function(menu As WindowsApplication1.frmMenu) CType(OtherMastersTests.Member(menu, item), DevExpress.XtraBars.BarItem).Visibility = DevExpress.XtraBars.BarItemVisibility.Always
+        Assert.False(shows(OtherMastersTests.LoggedInMenu()))
+        Dim shown = OtherMastersTests.LoggedInMenu(company:=company)
+        Assert.Equal(company, Global_("gCompanyinfo")(16))
+        Assert.Equal(UserOf(company), Global_("gcUserId"))
+        Assert.True(shows(shown))
     End Sub
 
     <Fact>

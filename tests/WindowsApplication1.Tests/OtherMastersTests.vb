@@ -8,16 +8,18 @@ Public Class OtherMastersTests
     Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
 
     ''' <summary>
-    ''' Logs in as frmLogin does (a Branch login as frmMenu's relogin brings its type, through gLoginType) and gives
-    ''' frmMenu, the default instance the screens name.
+    ''' Logs in as frmLogin does (a Branch login as frmMenu's relogin brings its type, through gLoginType), as the user
+    ''' of a seeded company (the program started with that company's LdMaster.ini), and gives frmMenu, the default
+    ''' instance the screens name.
     ''' </summary>
-    Friend Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
+    Friend Shared Function LoggedInMenu(Optional branch As Boolean = False, Optional company As String = "0010") As WindowsApplication1.frmMenu
+        LoginTests.StartingAs(company)
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             Dim shown = LoginTests.Answering(Sub()
                                      ok = login.OnLoginLoad()
                                      Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
-                                     ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                     ok = ok AndAlso login.OnConnect(False, LoginTests.UserOf(company), "Ccm12345") AndAlso login.AfterConnectValidate()
                                  End Sub)
             Assert.True(ok, String.Join(" | ", shown))
         End Using
@@ -25,7 +27,39 @@ Public Class OtherMastersTests
         Dim menu As WindowsApplication1.frmMenu = forms.GetType().GetProperty("frmMenu", Any).GetValue(forms)
         LoginTests.Answering(Sub() menu.Show())
         Application.DoEvents()
+        If Not branch AndAlso Not Shown.ContainsKey(company) Then Shown(company) = Buttons(menu).Where(Function(b) b.Visibility = DevExpress.XtraBars.BarItemVisibility.Always).Select(Function(b) b.Name).ToList()
         Return menu
+    End Function
+
+    ''' <summary>
+    ''' Logs in (HO) through frmLogin's own code, for a test that opens a frmMenu of its own: as the user given (of
+    ''' company 0010), else as the user of the seeded company whose menu shows the item (0010's without an item).
+    ''' </summary>
+    Friend Shared Sub LogIn(Optional item As String = Nothing, Optional user As String = Nothing, Optional password As String = "Ccm12345")
+        Dim company = If(item Is Nothing OrElse user IsNot Nothing, "0010", CompanyShowing(item))
+        LoginTests.StartingAs(company)
+        Using login As New WindowsApplication1.frmLogin()
+            Dim ok As Boolean
+            Dim shown = LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, If(user, LoginTests.UserOf(company)), password) AndAlso login.AfterConnectValidate())
+            Assert.True(ok, String.Join(" | ", shown))
+        End Using
+    End Sub
+
+    ''' <summary>The items each seeded company's menu shows to its user (HO login).</summary>
+    Private Shared ReadOnly Shown As New Dictionary(Of String, List(Of String))
+
+    ''' <summary>
+    ''' The first seeded company, 0010 first, whose menu shows the item to its user: frmMenu's SetMenuDisplay shows some
+    ''' items only for the company codes it names. A Branch login's menu shows every item the user's menu rows name
+    ''' (SetMenuDisplay is the HO login's), and the service reads company 0010. 0010 when no company shows it.
+    ''' </summary>
+    Friend Shared Function CompanyShowing(item As String, Optional branch As Boolean = False) As String
+        If branch Then Return "0010"
+        For Each company In {"0010", "0001", "0003", "0002", "0011", "0016", "0022", "0035"}
+            If Not Shown.ContainsKey(company) Then LoggedInMenu(company:=company)
+            If Shown(company).Contains(item) Then Return company
+        Next
+        Return "0010"
     End Function
 
     ''' <summary>
@@ -144,7 +178,7 @@ Public Class OtherMastersTests
     ''' <summary>Opens the screen from its menu item as the user does; gives the screen and the menu item (and in
     ''' <paramref name="shown"/> the messages the opening showed).</summary>
     Friend Shared Function Opened(item As String, screenName As String, Optional branch As Boolean = False, Optional ByRef shown As List(Of String) = Nothing) As (Screen As Form, Button As DevExpress.XtraBars.BarItem)
-        Dim menu = LoggedInMenu(branch)
+        Dim menu = LoggedInMenu(branch, CompanyShowing(item, branch))
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
         shown = Doing(Sub() button.PerformClick())
         Return (menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed), button)
@@ -329,7 +363,7 @@ Public Class OtherMastersTests
     <InlineData("ProfileInfo", "frmProfileSetting")>
     <InlineData("mnubravaNixsMaster", "FrmBravaNixsMaster")>
     Public Sub MenuItemOpensItsScreen(item As String, screenName As String)
-        Dim menu = LoggedInMenu()
+        Dim menu = LoggedInMenu(company:=CompanyShowing(item))
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty(item, Any).GetValue(menu)
         Dim shown = Doing(Sub() button.PerformClick(), DialogResult.OK)
         Dim screen = menu.MdiChildren.Single(Function(f) f.GetType().Name = screenName AndAlso Not f.IsDisposed)

@@ -22,14 +22,15 @@ Public Class ReportsTests
     Private Shared ReadOnly LoginType As FieldInfo = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType")
 
     ''' <summary>Logs the seeded user in (HO, or Branch through the service's host) through frmLogin's own code and opens frmMenu.</summary>
-    Private Shared Function LoggedInMenu(Optional branch As Boolean = False) As WindowsApplication1.frmMenu
+    Private Shared Function LoggedInMenu(Optional branch As Boolean = False, Optional company As String = "0010") As WindowsApplication1.frmMenu
+        LoginTests.StartingAs(company)
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             LoginTests.Answering(Sub()
                                      ok = login.OnLoginLoad()
                                      ' The Branch type reaches the login control as frmMenu's relogin brings it.
                                      LoginType.SetValue(Nothing, If(branch, 1, 0))
-                                     ok = ok AndAlso login.OnConnect(False, "CCMADMIN", "Ccm12345") AndAlso login.AfterConnectValidate()
+                                     ok = ok AndAlso login.OnConnect(False, LoginTests.UserOf(company), "Ccm12345") AndAlso login.AfterConnectValidate()
                                  End Sub)
             Assert.True(ok)
         End Using
@@ -135,7 +136,7 @@ Public Class ReportsTests
 
     <Theory, MemberData(NameOf(RptAllItems))>
     Public Sub CommonReportOpensForItsMenuItem(item As String, index As Integer)
-        Using menu = LoggedInMenu()
+        Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
             Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
             Assert.Equal(index, CInt(screen.pnMenuIndex))
             Assert.True(screen.Visible)
@@ -171,7 +172,7 @@ Public Class ReportsTests
 
     <Theory, MemberData(NameOf(RptAllReports))>
     Public Sub CommonReportListsItsRowsForItsMenuItem(item As String, column As String, value As String)
-        Using menu = LoggedInMenu()
+        Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
             Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
             CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
             CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
@@ -208,7 +209,7 @@ Public Class ReportsTests
     Public Sub CommonReportListsTheRowsItsMenuItemReports(item As String, insert As String, remove As String, column As String, value As String)
         Execute(insert)
         Try
-            Using menu = LoggedInMenu()
+            Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
                 Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
                 CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
                 CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
@@ -237,7 +238,7 @@ Public Class ReportsTests
 
     <Theory, MemberData(NameOf(RptAllNamedReports))>
     Public Sub CommonReportListsTheRowsOfTheReportTypedInItsReportBox(item As String, report As String, column As String, value As String)
-        Using menu = LoggedInMenu()
+        Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
             Dim screen = OpenReport(Of WindowsApplication1.frmRptAll)(menu, item)
             CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
             CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
@@ -352,7 +353,7 @@ Public Class ReportsTests
 
     <Theory, MemberData(NameOf(ComRptItems))>
     Public Sub ReportCriteriaScreenOpensForItsMenuItem(item As String, index As Integer)
-        Using menu = LoggedInMenu()
+        Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
             Dim screen = Open(Of WindowsApplication1.frmcomrpt)(menu, item)
             Assert.Equal(index, screen.pnMenuIndex)
             Assert.True(screen.Visible)
@@ -407,7 +408,7 @@ Public Class ReportsTests
     <InlineData("mnuldclbrokaudittrailrpt", GetType(WindowsApplication1.frmAuditLDTrailReports))>
     <InlineData("mnucytevoaudit", GetType(WindowsApplication1.frmAuditBrokerage))>
     Public Sub ReportScreenOpensForItsMenuItem(item As String, screen As Type)
-        Using menu = LoggedInMenu()
+        Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
             Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
             Application.DoEvents()
             Assert.Contains(menu.MdiChildren, Function(f) f.GetType() Is screen AndAlso f.Visible)
@@ -420,7 +421,7 @@ Public Class ReportsTests
     <InlineData("mnuRptSSLMIS", GetType(WindowsApplication1.frmSSLMISReport))>
     <InlineData("mnuSTCIwmsReport", GetType(WindowsApplication1.frmSTCIwmsReport))>
     Public Sub OtherProgramsReportOpensForItsMenuItem(item As String, screen As Type)
-        Using menu = LoggedInMenu()
+        Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
             Dim shown = LoginTests.Answering(Sub() CType(Member(menu, item), DevExpress.XtraBars.BarItem).PerformClick())
             Application.DoEvents()
             Assert.Contains(menu.MdiChildren, Function(f) f.GetType() Is screen AndAlso f.Visible)
@@ -467,7 +468,7 @@ Public Class ReportsTests
 
     <Fact>
     Public Sub PcrReportsListARequestsAuditTrailAndTheRequestsAndExportThem()
-        Using menu = LoggedInMenu()
+        Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing("mnuPCRReports"))
             Dim screen = Open(Of WindowsApplication1.frmPCRReports)(menu, "mnuPCRReports")
             Dim audit = CType(Member(screen, "grvwAuditTrail"), DevExpress.XtraGrid.Views.Grid.GridView)
             ' The Audit Trail tab's Refresh without a PCR number stops at the screen's message.

@@ -376,7 +376,8 @@ Public Class UtiMastersTests
         Dim opened = Masters.Opened("mnuUtiuserlevel", "frmUtiUserMenuRole")
         Dim screen = opened.Screen
         Try
-            Assert.Equal("CCMADMIN", CStr(Masters.Member(screen, "ctxtUserID").Text))
+            ' The first user by id: the seeded companies' users (db/161_companies.sql) come before CCMADMIN.
+            Assert.Equal("CCM0001", CStr(Masters.Member(screen, "ctxtUserID").Text))
             Masters.Click(screen, "Add")
             Masters.Type(screen, "ctxtUserID", "UTIUSR27")
             Masters.Type(screen, "ctxtUserName", "Meera")
