@@ -94,18 +94,32 @@ Public Class LoginTests
     End Function
 
     ''' <summary>
-    ''' Puts the program where it starts for another seeded company: its LdMaster.ini is that company's (LdMaster.code.ini
-    ''' beside the program), and it has read no company row yet (each login adds one to gCompanyinfo, whose 16th value,
-    ''' the first login's company code, the menu reads) nor shown a menu. The next login, as that company's user, reads it.
+    ''' Puts the program where it starts for another seeded company: it has read no company row yet (each login adds one
+    ''' to gCompanyinfo, whose 16th value, the first login's company code, the menu reads) nor shown a menu. The next
+    ''' login, as that company's user, reads the company's LdMaster.ini (LoginLoaded).
     ''' </summary>
     Friend Shared Sub StartingAs(code As String)
         If code = Company Then Return
         Dim forms = Program.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
         forms.GetType().GetProperty("frmMenu").SetValue(forms, Nothing)
         CType(Global_("gCompanyinfo"), Microsoft.VisualBasic.Collection).Clear()
-        Place(Path.Combine(Built, If(code = "0010", "LdMaster.ini", "LdMaster." & code & ".ini")), Path.Combine(Application.StartupPath, "LdMaster.ini"))
         Company = code
     End Sub
+
+    ''' <summary>
+    ''' The login's load, whose Sub Main reads LdMaster.ini beside the program: the ini of the company the program starts
+    ''' as (LdMaster.code.ini), company 0010's again at once, as other test runs on this machine read the same place.
+    ''' </summary>
+    Friend Shared Function LoginLoaded(login As WindowsApplication1.frmLogin) As Boolean
+        If Company = "0010" Then Return login.OnLoginLoad()
+        Dim ini = Path.Combine(Application.StartupPath, "LdMaster.ini")
+        Place(Path.Combine(Built, "LdMaster." & Company & ".ini"), ini)
+        Try
+            Return login.OnLoginLoad()
+        Finally
+            Place(Path.Combine(Built, "LdMaster.ini"), ini)
+        End Try
+    End Function
 
     ''' <summary>After each test that logged in to another company, the program starts again as company 0010's.</summary>
     Public Class BackInCompany0010

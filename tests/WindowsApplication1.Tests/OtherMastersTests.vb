@@ -17,7 +17,7 @@ Public Class OtherMastersTests
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             Dim shown = LoginTests.Answering(Sub()
-                                     ok = login.OnLoginLoad()
+                                     ok = LoginTests.LoginLoaded(login)
                                      Program.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, If(branch, 1, 0))
                                      ok = ok AndAlso login.OnConnect(False, LoginTests.UserOf(company), "Ccm12345") AndAlso login.AfterConnectValidate()
                                  End Sub)
@@ -40,7 +40,7 @@ Public Class OtherMastersTests
         LoginTests.StartingAs(company)
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
-            Dim shown = LoginTests.Answering(Sub() ok = login.OnLoginLoad() AndAlso login.OnConnect(False, If(user, LoginTests.UserOf(company)), password) AndAlso login.AfterConnectValidate())
+            Dim shown = LoginTests.Answering(Sub() ok = LoginTests.LoginLoaded(login) AndAlso login.OnConnect(False, If(user, LoginTests.UserOf(company)), password) AndAlso login.AfterConnectValidate())
             Assert.True(ok, String.Join(" | ", shown))
         End Using
     End Sub
@@ -89,7 +89,7 @@ Public Class OtherMastersTests
                                        ' The export window: its sheet's texts, as the user reads them.
                                        Dim sheet As DevExpress.Spreadsheet.Worksheet = CType(Member(f, "SpreadsheetCtrl"), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
                                        shown.Add(f.Text)
-                                       For r = 1 To 20
+                                       For r = 1 To 40
                                            For Each c In "ABCDEFGH"
                                                Dim v = sheet.Cells(c & r).Value
                                                If v IsNot Nothing Then shown.Add(CStr(v).Trim())

@@ -27,7 +27,7 @@ Public Class ReportsTests
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             LoginTests.Answering(Sub()
-                                     ok = login.OnLoginLoad()
+                                     ok = LoginTests.LoginLoaded(login)
                                      ' The Branch type reaches the login control as frmMenu's relogin brings it.
                                      LoginType.SetValue(Nothing, If(branch, 1, 0))
                                      ok = ok AndAlso login.OnConnect(False, LoginTests.UserOf(company), "Ccm12345") AndAlso login.AfterConnectValidate()
