@@ -201,7 +201,9 @@ Namespace DevExpress.XtraEditors
         Public Overridable Sub SelectAll()
         End Sub
 
+        ''' <summary>As on Windows, a disabled editor runs no leave-check.</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
+            If Not Enabled Then Return
             CommitText()
             MyBase.OnValidating(e)
             Item.RaiseValidating(Me, e)
@@ -251,6 +253,8 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnEnabledChanged(e As EventArgs)
             MyBase.OnEnabledChanged(e)
             If Not Enabled AndAlso Inner IsNot Nothing Then Item.AppearanceDisabled.ApplyTo(Inner)
+            ' As on Windows, an editor disabled while it has the focus hands it on to the next control.
+            If Not Enabled AndAlso ContainsFocus Then TryCast(GetContainerControl(), Control)?.SelectNextControl(Me, True, True, True, True)
         End Sub
 
         Private _customDisplayText As CustomDisplayTextEventHandler
@@ -298,7 +302,11 @@ Namespace DevExpress.XtraEditors
             AddHandler box.KeyDown, AddressOf BoxKeyDown
             AddHandler box.Validating, Sub(s, e) If Not Properties.Mask.Accepts(box.Text, True) Then e.Cancel = Not InvalidValueAccepted(box.Text)
             AddHandler box.Enter, Sub() UpdateDisplay()
-            AddHandler box.Leave, Sub() UpdateDisplay()
+            ' Typed text becomes the value as the box is left, before it shows the value again (Leave comes before Validating).
+            AddHandler box.Leave, Sub()
+                                      CommitText()
+                                      UpdateDisplay()
+                                  End Sub
             OnPropertiesChanged()
         End Sub
 
@@ -556,6 +564,12 @@ Namespace DevExpress.XtraEditors
         Protected Overridable Sub OnButtonClick(e As ButtonPressedEventArgs)
         End Sub
 
+        ''' <summary>A click on a button: the editor takes the focus first (unless the box left refuses it), then the button acts.</summary>
+        Private Sub ClickButton(button As EditorButton)
+            If Not ContainsFocus AndAlso MaskBox.CanFocus Then MaskBox.Focus()
+            If ContainsFocus OrElse Not MaskBox.CanFocus Then PerformClick(button)
+        End Sub
+
         Protected Friend Overrides Sub OnPropertiesChanged()
             MyBase.OnPropertiesChanged()
             If _strip Is Nothing OrElse MaskBox Is Nothing Then Return
@@ -567,7 +581,7 @@ Namespace DevExpress.XtraEditors
                 Dim eb = b
                 Dim btn As New Button With {.Text = b.DisplayText(), .Image = b.Image, .Enabled = b.Enabled AndAlso Not Properties.ReadOnly,
                     .Width = If(b.Width > 0, b.Width, 20), .Height = Height, .Margin = Padding.Empty, .FlatStyle = FlatStyle.Flat, .TabStop = False}
-                AddHandler btn.Click, Sub() PerformClick(eb)
+                AddHandler btn.Click, Sub() ClickButton(eb)
                 _strip.Controls.Add(btn)
             Next
         End Sub
@@ -576,7 +590,7 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A button editor whose drop-down button opens a popup under it.</summary>
     Public Class PopupBaseEdit
         Inherits ButtonEdit
-        Private _drop As ToolStripDropDown
+        Private _drop As PopupDrop
         Public Event QueryPopUp As CancelEventHandler
         Public Event Popup As EventHandler
         Public Event CloseUp As CloseUpEventHandler
@@ -600,8 +614,55 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             AddHandler MaskBox.MouseDown, Sub() If Properties.TextEditStyle = TextEditStyles.DisableTextEditor AndAlso Not IsPopupOpen Then ShowPopup()
-            AddHandler MaskBox.KeyDown, Sub(s, e) If e.KeyCode = Keys.F4 OrElse (e.Alt AndAlso e.KeyCode = Keys.Down) Then ShowPopup()
         End Sub
+
+        ''' <summary>F4 and Alt+Down open or close the popup (before the form's menu takes Alt); while it is open, its keys go to it.</summary>
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+            Return TakeKey(keyData) OrElse MyBase.ProcessCmdKey(msg, keyData)
+        End Function
+
+        Private Function TakeKey(keyData As Keys) As Boolean
+            If keyData = Keys.F4 OrElse keyData = (Keys.Alt Or Keys.Down) Then
+                If IsPopupOpen Then ClosePopup() Else ShowPopup()
+                Return True
+            End If
+            Return IsPopupOpen AndAlso PopupKey(keyData)
+        End Function
+
+        ''' <summary>The popup window. It keeps the keyboard while it is open (Mono's drop-downs do), so it hands the keys and
+        ''' typed characters on to its editor, whose box keeps the focus.</summary>
+        Private Class PopupDrop
+            Inherits ToolStripDropDown
+            Private ReadOnly _edit As PopupBaseEdit
+            Public Sub New(edit As PopupBaseEdit)
+                _edit = edit
+            End Sub
+            Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+                If keyData = Keys.Back AndAlso Not _edit.MaskBox.ReadOnly Then
+                    Dim box = _edit.MaskBox
+                    If box.SelectionLength = 0 AndAlso box.SelectionStart > 0 Then box.Select(box.SelectionStart - 1, 1)
+                    box.SelectedText = ""
+                    Return True
+                End If
+                Return _edit.TakeKey(keyData) OrElse MyBase.ProcessCmdKey(msg, keyData)
+            End Function
+            ''' <summary>Closes as the Escape key does, which also gives the keyboard back (Close alone keeps it under Mono).</summary>
+            Public Sub Dismiss()
+                If Not ProcessDialogKey(Keys.Escape) OrElse Visible Then Close()
+            End Sub
+            Protected Overrides Function ProcessDialogChar(charCode As Char) As Boolean
+                If Char.IsControl(charCode) OrElse _edit.MaskBox.ReadOnly Then Return MyBase.ProcessDialogChar(charCode)
+                _edit.MaskBox.SelectedText = charCode
+                Return True
+            End Function
+        End Class
+
+        ''' <summary>A key pressed while the popup is open; true when the popup took it (Escape closes it).</summary>
+        Protected Overridable Function PopupKey(key As Keys) As Boolean
+            If key <> Keys.Escape Then Return False
+            ClosePopup()
+            Return True
+        End Function
 
         Protected Overrides Sub OnButtonClick(e As ButtonPressedEventArgs)
             Select Case e.Button.Kind
@@ -628,7 +689,7 @@ Namespace DevExpress.XtraEditors
             If e.Cancel OrElse Not Properties.RaiseQueryPopUp(Me) Then Return
             Dim content = CreatePopupControl()
             If content Is Nothing Then Return
-            _drop = New ToolStripDropDown With {.AutoSize = True, .Padding = Padding.Empty}
+            _drop = New PopupDrop(Me) With {.AutoSize = True, .Padding = Padding.Empty}
             Dim host As New ToolStripControlHost(content) With {.Margin = Padding.Empty, .Padding = Padding.Empty, .AutoSize = False, .Size = content.Size}
             _drop.Items.Add(host)
             RaisePopupEvents()
@@ -649,13 +710,13 @@ Namespace DevExpress.XtraEditors
             Dim e As New CloseUpEventArgs(value, accept)
             RaiseEvent CloseUp(Me, e)
             Properties.RaiseCloseUp(Me, e)
-            If _drop IsNot Nothing Then _drop.Close() : _drop = Nothing
+            If _drop IsNot Nothing Then _drop.Dismiss() : _drop = Nothing
             If e.AcceptValue Then ChangeEditValue(e.Value, True)
             RaiseClosed(If(accept, PopupCloseMode.Normal, PopupCloseMode.Cancel))
         End Sub
 
         Public Sub ClosePopup()
-            If _drop IsNot Nothing Then _drop.Close() : _drop = Nothing
+            If _drop IsNot Nothing Then _drop.Dismiss() : _drop = Nothing
         End Sub
 
         Public Sub CancelPopup()
@@ -843,10 +904,47 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        Private _list As DataGridView
+
+        Public Sub New()
+            AddHandler MaskBox.TextChanged, Sub() If IsPopupOpen AndAlso MaskBox.Focused Then MoveTo(RowStartingWith(MaskBox.Text))
+        End Sub
+
+        ''' <summary>The row that shows <paramref name="text"/>, else the first whose text begins with it; -1 for none.</summary>
+        Private Function RowStartingWith(text As String) As Integer
+            Dim rows = Properties.GetRows()
+            If rows Is Nothing OrElse String.IsNullOrEmpty(text) Then Return -1
+            Dim shown = rows.Cast(Of Object).Select(Function(r) Convert.ToString(Properties.GetPropertyValue(r, Properties.ShownMember))).ToList()
+            Dim i = shown.FindIndex(Function(t) String.Equals(t, text, StringComparison.CurrentCultureIgnoreCase))
+            Return If(i >= 0, i, shown.FindIndex(Function(t) t.StartsWith(text, StringComparison.CurrentCultureIgnoreCase)))
+        End Function
+
+        Private Sub MoveTo(index As Integer)
+            If _list Is Nothing OrElse index < 0 OrElse index >= _list.Rows.Count Then Return
+            _list.CurrentCell = _list.Rows(index).Cells(0)
+        End Sub
+
+        ''' <summary>While the list is open, Up and Down move through it and Enter takes the row.</summary>
+        Protected Overrides Function PopupKey(key As Keys) As Boolean
+            If _list Is Nothing OrElse _list.Rows.Count = 0 Then Return MyBase.PopupKey(key)
+            Dim at = If(_list.CurrentRow Is Nothing, -1, _list.CurrentRow.Index)
+            Select Case key
+                Case Keys.Down : MoveTo(Math.Min(at + 1, _list.Rows.Count - 1))
+                Case Keys.Up : MoveTo(Math.Max(at - 1, 0))
+                Case Keys.Enter
+                    If at < 0 Then Return MyBase.PopupKey(Keys.Escape)
+                    ClosePopup(Properties.GetPropertyValue(Properties.GetRows()(at), Properties.KeyMember), True)
+                Case Else : Return MyBase.PopupKey(key)
+            End Select
+            Return True
+        End Function
+
+        ''' <summary>Typed text takes the row that shows it, else the first row whose text begins with it.</summary>
         Protected Overrides Function ParseText(text As String) As Object
             If String.IsNullOrEmpty(text) Then Return Nothing
-            Dim key = Properties.GetKeyValueByDisplayText(text)
-            If key IsNot Nothing Then Return key
+            If text = Properties.GetDisplayText(EditValue) Then Return EditValue
+            Dim i = RowStartingWith(text)
+            If i >= 0 Then Return Properties.GetPropertyValue(Properties.GetRows()(i), Properties.KeyMember)
             Dim e = Properties.RaiseProcessNewValue(Me, text)
             If e.Handled Then Return Properties.GetKeyValueByDisplayText(Convert.ToString(e.DisplayValue))
             Return EditValue
@@ -898,21 +996,23 @@ Namespace DevExpress.XtraEditors
             Return New List(Of Tuple(Of String, String)) From {Tuple.Create(Properties.ShownMember, Properties.ShownMember)}
         End Function
 
+        ''' <summary>The list of rows, filled cell by cell (a grid bound off a form shows no rows); the current row is the value's.</summary>
         Protected Overrides Function CreatePopupControl() As Control
             Dim rows = Properties.GetRows()
             If rows Is Nothing Then Return Nothing
+            Dim cols = PopupColumns()
             Dim grid As New DataGridView With {.ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False,
-                .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False, .AutoGenerateColumns = False,
-                .ColumnHeadersVisible = Properties.ShowHeader, .Width = Math.Max(Width, Properties.PopupWidth), .Height = 22 * (Math.Min(rows.Count, Properties.DropDownRows) + 1) + 4}
-            For Each c In PopupColumns()
-                grid.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = c.Item1, .HeaderText = c.Item2, .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill})
+                .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False, .TabStop = False,
+                .ColumnHeadersVisible = Properties.ShowHeader, .Width = Math.Max(Width, Properties.PopupWidth), .Height = 22 * (Math.Min(Math.Max(rows.Count, 1), Properties.DropDownRows) + 1) + 4}
+            For Each c In cols
+                grid.Columns.Add(New DataGridViewTextBoxColumn With {.HeaderText = c.Item2, .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill})
             Next
-            grid.DataSource = rows
-            Dim pick = Sub()
-                           If grid.CurrentRow IsNot Nothing Then ClosePopup(Properties.GetPropertyValue(rows(grid.CurrentRow.Index), Properties.KeyMember), True)
-                       End Sub
-            AddHandler grid.CellClick, Sub(s, e) If e.RowIndex >= 0 Then pick()
-            AddHandler grid.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then pick() : e.Handled = True
+            For Each r In rows
+                grid.Rows.Add(cols.Select(Function(c) Properties.GetPropertyValue(r, c.Item1)).ToArray())
+            Next
+            _list = grid
+            MoveTo(ItemIndex)
+            AddHandler grid.CellClick, Sub(s, e) If e.RowIndex >= 0 Then ClosePopup(Properties.GetPropertyValue(rows(e.RowIndex), Properties.KeyMember), True)
             Return grid
         End Function
     End Class
@@ -1032,16 +1132,31 @@ Namespace DevExpress.XtraEditors
             ChangeEditValue(Joined(), True)
         End Sub
 
+        Public Sub New()
+            AddHandler MaskBox.MouseDown, Sub() If Not IsPopupOpen Then ShowPopup()
+        End Sub
+
+        ''' <summary>The items with their check boxes; a click on an item ticks or clears it (where the list's own click
+        ''' only selects it, the click is finished here), and so does Space.</summary>
         Protected Overrides Function CreatePopupControl() As Control
             Dim list As New CheckedListBox With {.CheckOnClick = True, .Width = Math.Max(Width, 120), .IntegralHeight = False}
             For Each it In Properties.Items
                 list.Items.Add(it, it.Checked)
             Next
-            list.Height = Math.Min(Math.Max(1, Properties.Items.Count), Properties.DropDownRows) * list.ItemHeight + 8
+            list.Height = Math.Min(Math.Max(1, Properties.Items.Count), Properties.DropDownRows) * Math.Max(list.ItemHeight, list.Font.Height + 4) + 8
             AddHandler list.ItemCheck, Sub(s, e)
                                            Properties.Items(e.Index).Checked = (e.NewValue = CheckState.Checked)
                                            BeginInvoke(New Action(Sub() ChangeEditValue(Joined(), True)))
                                        End Sub
+            Dim clicked = -1, before = False
+            AddHandler list.MouseDown, Sub(s, e)
+                                           clicked = list.IndexFromPoint(e.Location)
+                                           If clicked >= 0 Then before = list.GetItemChecked(clicked)
+                                       End Sub
+            AddHandler list.MouseUp, Sub(s, e)
+                                         Dim i = clicked
+                                         If i >= 0 AndAlso i = list.IndexFromPoint(e.Location) Then BeginInvoke(New Action(Sub() If list.GetItemChecked(i) = before Then list.SetItemChecked(i, Not before)))
+                                     End Sub
             Return list
         End Function
 
