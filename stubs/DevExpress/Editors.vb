@@ -201,13 +201,56 @@ Namespace DevExpress.XtraEditors
         Public Overridable Sub SelectAll()
         End Sub
 
-        ''' <summary>As on Windows, a disabled editor runs no leave-check.</summary>
+        ''' <summary>As on Windows, a disabled editor runs no leave-check, nor does one while another runs (Mono raises one as
+        ''' the other's message box takes the focus); a check that puts the focus on a box (this one, as "can not be left
+        ''' blank" does, or the next, as "go on to the courier" does) ends the move there: the move that raised it is dropped,
+        ''' and the focus goes to that box without checking this one again.</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            If Not Enabled Then Return
+            If Not Enabled OrElse _leaveCheck IsNot Nothing Then Return
+            If _checkedLeave Then
+                _checkedLeave = False
+                Return
+            End If
+            ' Mono moves the focus twice for one click in a text box: a move refused once is refused again, unasked.
+            If _refused Then
+                e.Cancel = True
+                Return
+            End If
             CommitText()
-            MyBase.OnValidating(e)
-            Item.RaiseValidating(Me, e)
+            _leaveCheck = Me
+            _focusAsked = Nothing
+            Try
+                MyBase.OnValidating(e)
+                Item.RaiseValidating(Me, e)
+            Finally
+                _leaveCheck = Nothing
+            End Try
+            Dim asked = _focusAsked
+            Dim now = TryCast(GetContainerControl(), ContainerControl)?.ActiveControl
+            If asked Is Nothing AndAlso now IsNot Nothing AndAlso now IsNot Me AndAlso Not Contains(now) AndAlso now.Focused Then asked = now
+            If asked IsNot Nothing Then e.Cancel = True
+            If Not e.Cancel OrElse Not IsHandleCreated Then Return
+            If asked Is Nothing OrElse asked Is Me Then
+                _refused = True
+                BeginInvoke(New Action(Sub() _refused = False))
+            Else
+                _checkedLeave = True
+                BeginInvoke(New Action(Sub()
+                                           If asked.CanFocus Then asked.Focus()
+                                           _checkedLeave = False
+                                       End Sub))
+            End If
         End Sub
+        Private _checkedLeave As Boolean
+        Private _refused As Boolean
+        Private Shared _leaveCheck As BaseEdit
+        Private Shared _focusAsked As Control
+
+        ''' <summary>Focuses the editor; asked for during a leave-check, it is where that check leaves the focus.</summary>
+        Public Shadows Function Focus() As Boolean
+            If _leaveCheck IsNot Nothing Then _focusAsked = Me
+            Return MyBase.Focus()
+        End Function
 
         ''' <summary>Takes typed text into the value (editors that do so only on leaving).</summary>
         Protected Overridable Sub CommitText()
