@@ -85,6 +85,13 @@ Namespace DevExpress.XtraEditors
             AddHandler c.MouseDown, Sub(s, e) OnMouseDown(e)
             AddHandler c.MouseUp, Sub(s, e) OnMouseUp(e)
             AddHandler c.MouseWheel, Sub(s, e) OnMouseWheel(e)
+            AddHandler c.GotFocus, Sub(s, e) RaiseFocusEvent(e, True)
+            AddHandler c.LostFocus, Sub(s, e) RaiseFocusEvent(e, False)
+        End Sub
+
+        ''' <summary>The editor's GotFocus and LostFocus are its inner control's.</summary>
+        Private Sub RaiseFocusEvent(e As EventArgs, got As Boolean)
+            If got Then MyBase.OnGotFocus(e) Else MyBase.OnLostFocus(e)
         End Sub
 
         Public Overridable Property EditValue As Object
@@ -256,9 +263,16 @@ Namespace DevExpress.XtraEditors
         Protected Overridable Sub CommitText()
         End Sub
 
+        Protected Overrides Sub OnLostFocus(e As EventArgs)
+            If Inner Is Nothing OrElse Not Inner.CanFocus Then MyBase.OnLostFocus(e)
+        End Sub
+
         Protected Overrides Sub OnGotFocus(e As EventArgs)
-            MyBase.OnGotFocus(e)
-            If Inner IsNot Nothing AndAlso Inner.CanFocus Then Inner.Focus()
+            If Inner Is Nothing OrElse Not Inner.CanFocus Then
+                MyBase.OnGotFocus(e)
+            ElseIf Not Inner.Focused Then
+                Inner.Focus()
+            End If
         End Sub
 
         Protected Overrides Sub OnEnter(e As EventArgs)
@@ -687,17 +701,34 @@ Namespace DevExpress.XtraEditors
                     box.SelectedText = ""
                     Return True
                 End If
+                Dim ch = TypedChar(keyData)
+                If ch <> Nothing AndAlso Not _edit.MaskBox.ReadOnly AndAlso Not ContainsFocus Then
+                    _edit.MaskBox.SelectedText = ch
+                    Return True
+                End If
                 Return _edit.TakeKey(keyData) OrElse MyBase.ProcessCmdKey(msg, keyData)
+            End Function
+
+            ''' <summary>The character a key types (letters, digits, space and . - /); held here, a key makes no character: it goes on into the box unless the list itself has the focus.</summary>
+            Private Shared Function TypedChar(keyData As Keys) As Char
+                Dim key = keyData And Keys.KeyCode
+                Dim shift = (keyData And Keys.Modifiers) = Keys.Shift
+                If (keyData And Keys.Modifiers) <> Keys.None AndAlso Not shift Then Return Nothing
+                Select Case key
+                    Case Keys.A To Keys.Z : Return If(shift, ChrW(AscW("A"c) + key - Keys.A), ChrW(AscW("a"c) + key - Keys.A))
+                    Case Keys.D0 To Keys.D9 : If Not shift Then Return ChrW(AscW("0"c) + key - Keys.D0)
+                    Case Keys.NumPad0 To Keys.NumPad9 : Return ChrW(AscW("0"c) + key - Keys.NumPad0)
+                    Case Keys.Space : Return " "c
+                    Case Keys.OemPeriod, Keys.Decimal : Return "."c
+                    Case Keys.OemMinus, Keys.Subtract : Return If(shift, "_"c, "-"c)
+                    Case Keys.Oem2, Keys.Divide : Return "/"c
+                End Select
+                Return Nothing
             End Function
             ''' <summary>Closes as the Escape key does, which also gives the keyboard back (Close alone keeps it under Mono).</summary>
             Public Sub Dismiss()
                 If Not ProcessDialogKey(Keys.Escape) OrElse Visible Then Close()
             End Sub
-            Protected Overrides Function ProcessDialogChar(charCode As Char) As Boolean
-                If Char.IsControl(charCode) OrElse _edit.MaskBox.ReadOnly Then Return MyBase.ProcessDialogChar(charCode)
-                _edit.MaskBox.SelectedText = charCode
-                Return True
-            End Function
         End Class
 
         ''' <summary>A key pressed while the popup is open; true when the popup took it (Escape closes it).</summary>
@@ -950,7 +981,7 @@ Namespace DevExpress.XtraEditors
         Private _list As DataGridView
 
         Public Sub New()
-            AddHandler MaskBox.TextChanged, Sub() If IsPopupOpen AndAlso MaskBox.Focused Then MoveTo(RowStartingWith(MaskBox.Text))
+            AddHandler MaskBox.TextChanged, Sub() If IsPopupOpen Then MoveTo(RowStartingWith(MaskBox.Text))
         End Sub
 
         ''' <summary>The row that shows <paramref name="text"/>, else the first whose text begins with it; -1 for none.</summary>
