@@ -89,7 +89,7 @@ Namespace DevExpress.XtraEditors
             AddHandler c.LostFocus, Sub(s, e) RaiseFocusEvent(e, False)
         End Sub
 
-        ''' <summary>The editor's GotFocus and LostFocus are its inner control's.</summary>
+        ''' <summary>The editor's GotFocus and LostFocus are its inner control's too.</summary>
         Private Sub RaiseFocusEvent(e As EventArgs, got As Boolean)
             If got Then MyBase.OnGotFocus(e) Else MyBase.OnLostFocus(e)
         End Sub
@@ -263,16 +263,21 @@ Namespace DevExpress.XtraEditors
         Protected Overridable Sub CommitText()
         End Sub
 
-        Protected Overrides Sub OnLostFocus(e As EventArgs)
-            If Inner Is Nothing OrElse Not Inner.CanFocus Then MyBase.OnLostFocus(e)
-        End Sub
-
+        ''' <summary>The editor hands the focus it gets on to its inner box, which raises GotFocus for it; that hand-over is
+        ''' no LostFocus.</summary>
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             If Inner Is Nothing OrElse Not Inner.CanFocus Then
                 MyBase.OnGotFocus(e)
             ElseIf Not Inner.Focused Then
+                _handingOn = True
                 Inner.Focus()
+                _handingOn = False
             End If
+        End Sub
+        Private _handingOn As Boolean
+
+        Protected Overrides Sub OnLostFocus(e As EventArgs)
+            If Not _handingOn Then MyBase.OnLostFocus(e)
         End Sub
 
         Protected Overrides Sub OnEnter(e As EventArgs)
@@ -1077,7 +1082,7 @@ Namespace DevExpress.XtraEditors
             Dim cols = PopupColumns()
             Dim grid As New DataGridView With {.ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False,
                 .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False, .TabStop = False,
-                .ColumnHeadersVisible = Properties.ShowHeader, .Width = Math.Max(Width, Properties.PopupWidth), .Height = 22 * (Math.Min(Math.Max(rows.Count, 1), Properties.DropDownRows) + 1) + 4}
+                .ColumnHeadersVisible = Properties.ShowHeader, .Width = Math.Max(Math.Max(Width, Properties.PopupWidth), 110 * cols.Count), .Height = 22 * (Math.Min(Math.Max(rows.Count, 1), Properties.DropDownRows) + 1) + 4}
             For Each c In cols
                 grid.Columns.Add(New DataGridViewTextBoxColumn With {.HeaderText = c.Item2, .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill})
             Next

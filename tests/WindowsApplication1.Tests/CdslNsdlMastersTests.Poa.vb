@@ -220,6 +220,25 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
+    ''' <summary>The CDSL holiday master keeps the date typed into its date box (dd/MM/yyyy) for the DP ticked.</summary>
+    <Fact>
+    Public Sub CdslHolidayMasterSavesATypedDate()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "mnuCDSLHolidayMaster", "frmHolidayMaster", shown)
+            PoaClick(screen, "Add")
+            PoaMember(screen, "ccboFirmnumber").EditValue = "1"
+            PoaMember(screen, "ddpHolidayDate").Text = "14/11/2026"
+            PoaMember(screen, "ctxtDescription").Text = "Children Day"
+            Assert.Contains("ZENSATRO - CDSL Holiday Master: Holiday Saved Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal(1, PoaRows("select 1 from dpcdsl.tblholiday where dholidaydate = date '2026-11-14' and nfirmnumber = 1").Rows.Count)
+        Finally
+            PoaLeave(menu, "mnuCDSLHolidayMaster")
+            PoaRows("delete from dpcdsl.tblholiday where dholidaydate = date '2026-11-14'")
+        End Try
+    End Sub
+
     ''' <summary>The NSDL POA master through its toolbar: add a POA id for the DP and save, find it with Browse, change
     ''' its name, delete it.</summary>
     <Fact>
