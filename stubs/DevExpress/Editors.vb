@@ -85,13 +85,6 @@ Namespace DevExpress.XtraEditors
             AddHandler c.MouseDown, Sub(s, e) OnMouseDown(e)
             AddHandler c.MouseUp, Sub(s, e) OnMouseUp(e)
             AddHandler c.MouseWheel, Sub(s, e) OnMouseWheel(e)
-            AddHandler c.GotFocus, Sub(s, e) RaiseFocusEvent(e, True)
-            AddHandler c.LostFocus, Sub(s, e) RaiseFocusEvent(e, False)
-        End Sub
-
-        ''' <summary>The editor's GotFocus and LostFocus are its inner control's too.</summary>
-        Private Sub RaiseFocusEvent(e As EventArgs, got As Boolean)
-            If got Then MyBase.OnGotFocus(e) Else MyBase.OnLostFocus(e)
         End Sub
 
         Public Overridable Property EditValue As Object
@@ -208,22 +201,25 @@ Namespace DevExpress.XtraEditors
         Public Overridable Sub SelectAll()
         End Sub
 
-        ''' <summary>As on Windows, a disabled editor runs no leave-check, nor does one while another runs (Mono raises one as
+        ''' <summary>As on Windows, a disabled editor left runs no leave-check, nor does one while another runs (Mono raises one as
         ''' the other's message box takes the focus); a check that puts the focus on a box (this one, as "can not be left
         ''' blank" does, or the next, as "go on to the courier" does) ends the move there: the move that raised it is dropped,
         ''' and the focus goes to that box without checking this one again.</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            If Not Enabled OrElse _leaveCheck IsNot Nothing Then Return
+            If (Not Enabled AndAlso ContainsFocus) OrElse _leaveCheck IsNot Nothing Then Return
             If _checkedLeave Then
                 _checkedLeave = False
                 Return
             End If
             ' Mono moves the focus twice for one click in a text box: a move refused once is refused again, unasked.
-            If _refused Then
+            If _refused AndAlso _refusedText = Text Then
                 e.Cancel = True
                 Return
             End If
+            Dim leaving = ContainsFocus
             CommitText()
+            Dim container = TryCast(GetContainerControl(), ContainerControl)
+            Dim before = container?.ActiveControl
             _leaveCheck = Me
             _focusAsked = Nothing
             Try
@@ -232,24 +228,28 @@ Namespace DevExpress.XtraEditors
             Finally
                 _leaveCheck = Nothing
             End Try
+            If Not leaving OrElse Not IsHandleCreated Then Return
             Dim asked = _focusAsked
-            Dim now = TryCast(GetContainerControl(), ContainerControl)?.ActiveControl
-            If asked Is Nothing AndAlso now IsNot Nothing AndAlso now IsNot Me AndAlso Not Contains(now) AndAlso now.Focused Then asked = now
+            Dim now = container?.ActiveControl
+            If asked Is Nothing AndAlso now IsNot before AndAlso now IsNot Nothing AndAlso now IsNot Me AndAlso Not Contains(now) AndAlso now.Focused Then asked = now
             If asked IsNot Nothing Then e.Cancel = True
-            If Not e.Cancel OrElse Not IsHandleCreated Then Return
+            If Not e.Cancel Then Return
             If asked Is Nothing OrElse asked Is Me Then
                 _refused = True
+                _refusedText = Text
                 BeginInvoke(New Action(Sub() _refused = False))
             Else
-                _checkedLeave = True
                 BeginInvoke(New Action(Sub()
-                                           If asked.CanFocus Then asked.Focus()
+                                           If Not ContainsFocus OrElse Not asked.CanFocus Then Return
+                                           _checkedLeave = True
+                                           asked.Focus()
                                            _checkedLeave = False
                                        End Sub))
             End If
         End Sub
         Private _checkedLeave As Boolean
         Private _refused As Boolean
+        Private _refusedText As String
         Private Shared _leaveCheck As BaseEdit
         Private Shared _focusAsked As Control
 
@@ -263,21 +263,9 @@ Namespace DevExpress.XtraEditors
         Protected Overridable Sub CommitText()
         End Sub
 
-        ''' <summary>The editor hands the focus it gets on to its inner box, which raises GotFocus for it; that hand-over is
-        ''' no LostFocus.</summary>
         Protected Overrides Sub OnGotFocus(e As EventArgs)
-            If Inner Is Nothing OrElse Not Inner.CanFocus Then
-                MyBase.OnGotFocus(e)
-            ElseIf Not Inner.Focused Then
-                _handingOn = True
-                Inner.Focus()
-                _handingOn = False
-            End If
-        End Sub
-        Private _handingOn As Boolean
-
-        Protected Overrides Sub OnLostFocus(e As EventArgs)
-            If Not _handingOn Then MyBase.OnLostFocus(e)
+            MyBase.OnGotFocus(e)
+            If Inner IsNot Nothing AndAlso Inner.CanFocus Then Inner.Focus()
         End Sub
 
         Protected Overrides Sub OnEnter(e As EventArgs)
@@ -315,8 +303,6 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnEnabledChanged(e As EventArgs)
             MyBase.OnEnabledChanged(e)
             If Not Enabled AndAlso Inner IsNot Nothing Then Item.AppearanceDisabled.ApplyTo(Inner)
-            ' As on Windows, an editor disabled while it has the focus hands it on to the next control.
-            If Not Enabled AndAlso ContainsFocus Then TryCast(GetContainerControl(), Control)?.SelectNextControl(Me, True, True, True, True)
         End Sub
 
         Private _customDisplayText As CustomDisplayTextEventHandler
