@@ -700,7 +700,8 @@ Namespace DevExpress.XtraEditors
                 Return _edit.TakeKey(keyData) OrElse MyBase.ProcessCmdKey(msg, keyData)
             End Function
 
-            ''' <summary>The character a key types (letters, digits, space and . - /); held here, a key makes no character: it goes on into the box unless the list itself has the focus.</summary>
+            ''' <summary>The character a key types (letters, digits, space and . - /): while the drop-down holds the keyboard no
+            ''' character comes, so a key is typed into the editor's box here (unless the list itself has the focus).</summary>
             Private Shared Function TypedChar(keyData As Keys) As Char
                 Dim key = keyData And Keys.KeyCode
                 Dim shift = (keyData And Keys.Modifiers) = Keys.Shift
