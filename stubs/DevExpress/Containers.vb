@@ -1257,7 +1257,7 @@ Namespace DevExpress.XtraLayout
         Public Property Padding As Utils.Padding
         Public Property Spacing As Utils.Padding
         Public Property Tag As Object
-        Public Property Parent As LayoutControlGroup
+        Public Property Parent As LayoutGroup
         ''' <summary>Binds the item's properties (its Text) to a value, as a control's bindings do.</summary>
         Public ReadOnly Property DataBindings As New LayoutItemBindings(Me)
 
@@ -1365,7 +1365,7 @@ Namespace DevExpress.XtraLayout
     End Class
 
     ''' <summary>A group of items; the root group holds the whole layout.</summary>
-    Public Class LayoutControlGroup
+    Public Class LayoutGroup
         Inherits LayoutItemContainer
         Public ReadOnly Property Items As New LayoutItemCollection
         Public Property CaptionImage As Image
@@ -1391,7 +1391,7 @@ Namespace DevExpress.XtraLayout
                 For Each i In Items
                     Dim item = TryCast(i, LayoutControlItem)
                     If item?.Control IsNot Nothing Then item.Control.Enabled = value
-                    Dim g = TryCast(i, LayoutControlGroup)
+                    Dim g = TryCast(i, LayoutGroup)
                     If g IsNot Nothing Then g.Enabled = value
                 Next
             End Set
@@ -1436,8 +1436,9 @@ Namespace DevExpress.XtraLayout
         Public Property TextAlignMode As Integer
     End Class
 
-    Public Class LayoutGroup
-        Inherits LayoutControlGroup
+    ''' <summary>The group of a layout control, as its designer makes it.</summary>
+    Public Class LayoutControlGroup
+        Inherits LayoutGroup
     End Class
 
     Public Class TabbedControlGroup
@@ -1446,23 +1447,27 @@ Namespace DevExpress.XtraLayout
 
     ''' <summary>The base of the tabbed groups: its tab pages and the one shown.</summary>
     Public Class TabbedGroup
-        Inherits LayoutControlGroup
+        Inherits LayoutItemContainer
         Public ReadOnly Property TabPages As New LayoutItemCollection
-        Public Property SelectedTabPage As LayoutControlGroup
+        Public Property SelectedTabPage As LayoutGroup
             Get
                 Return _selectedTabPage
             End Get
-            Set(value As LayoutControlGroup)
+            Set(value As LayoutGroup)
                 Dim changed = value IsNot _selectedTabPage
                 _selectedTabPage = value
-                If changed Then value?.RaiseShown()
+                If Not changed Then Return
+                value?.RaiseShown()
+                Owner?.PlaceItems()
             End Set
         End Property
-        Private _selectedTabPage As LayoutControlGroup
+        Private _selectedTabPage As LayoutGroup
         Public Property SelectedTabPageIndex As Integer
         Public Property ShowTabHeader As DefaultBoolean
         Public Property HeaderOrientation As XtraTab.TabOrientation
         Public Property MultiLine As DefaultBoolean
+        ''' <summary>The row of page headers the layout shows for the group.</summary>
+        Friend Headers As TabControl
     End Class
 
     ''' <summary>The base of the layout groups, with their appearances.</summary>
@@ -1530,6 +1535,7 @@ Namespace DevExpress.XtraLayout
 
         Public Sub New()
             Appearance.Control.Bind(Me)
+            AutoScroll = True
             Root = New LayoutControlGroup With {.Name = "Root", .GroupBordersVisible = False}
         End Sub
 
@@ -1552,18 +1558,19 @@ Namespace DevExpress.XtraLayout
             End Get
         End Property
 
-        Private Shared Sub Collect(g As LayoutControlGroup, all As List(Of BaseLayoutItem))
+        Private Shared Sub Collect(g As BaseLayoutItem, all As List(Of BaseLayoutItem))
             If g Is Nothing Then Return
             all.Add(g)
-            Dim tabs = TryCast(g, TabbedControlGroup)
+            Dim tabs = TryCast(g, TabbedGroup)
             If tabs IsNot Nothing Then
-                For Each p In tabs.TabPages.OfType(Of LayoutControlGroup)()
+                For Each p In tabs.TabPages
                     Collect(p, all)
                 Next
             End If
-            For Each i In g.Items
-                Dim sub1 = TryCast(i, LayoutControlGroup)
-                If sub1 IsNot Nothing Then Collect(sub1, all) Else all.Add(i)
+            Dim group = TryCast(g, LayoutGroup)
+            If group Is Nothing Then Return
+            For Each i In group.Items
+                If TypeOf i Is LayoutGroup OrElse TypeOf i Is TabbedGroup Then Collect(i, all) Else all.Add(i)
             Next
         End Sub
 
@@ -1585,34 +1592,28 @@ Namespace DevExpress.XtraLayout
             PlaceItems()
         End Sub
 
-        ''' <summary>Puts each item's control at the item's place (after its caption) and shows or hides it.</summary>
+        ''' <summary>Puts each item's control at the item's place (after its caption) and shows or hides it; the layout
+        ''' scrolls where its items reach past its size.</summary>
         Public Sub PlaceItems()
             If _init > 0 OrElse _root Is Nothing Then Return
-            PlaceGroup(_root, Point.Empty, True)
+            PlaceGroup(_root, AutoScrollPosition, True)
         End Sub
 
-        ''' <summary>Item places are relative to their group; a bordered group has a caption line, a tabbed one a tab row
-        ''' and shows only its selected page.</summary>
-        Private Sub PlaceGroup(g As LayoutControlGroup, origin As Point, shown As Boolean)
+        ''' <summary>Item places are relative to their group; a bordered group has a caption line.</summary>
+        Private Sub PlaceGroup(g As LayoutGroup, origin As Point, shown As Boolean)
             g.Owner = Me
             shown = shown AndAlso g.Visible
             Dim inner = origin
             If g IsNot _root AndAlso g.GroupBordersVisible Then inner.Offset(2, 20)
-            Dim tabs = TryCast(g, TabbedControlGroup)
-            If tabs IsNot Nothing Then
-                inner.Offset(0, 24)
-                Dim pages = tabs.TabPages.OfType(Of LayoutControlGroup)().ToList()
-                Dim selected = If(tabs.SelectedTabPage, If(tabs.SelectedTabPageIndex >= 0 AndAlso tabs.SelectedTabPageIndex < pages.Count, pages(tabs.SelectedTabPageIndex), pages.FirstOrDefault()))
-                For Each p In pages
-                    PlaceGroup(p, inner, shown AndAlso p Is selected)
-                Next
-            End If
             For Each i In g.Items
                 i.Owner = Me
                 Dim at As New Point(inner.X + i.Location.X, inner.Y + i.Location.Y)
-                Dim subGroup = TryCast(i, LayoutControlGroup)
-                If subGroup IsNot Nothing Then
-                    PlaceGroup(subGroup, at, shown)
+                If TypeOf i Is LayoutGroup Then
+                    PlaceGroup(DirectCast(i, LayoutGroup), at, shown)
+                    Continue For
+                End If
+                If TypeOf i Is TabbedGroup Then
+                    PlaceTabs(DirectCast(i, TabbedGroup), at, shown)
                     Continue For
                 End If
                 Dim item = TryCast(i, LayoutControlItem)
@@ -1631,8 +1632,39 @@ Namespace DevExpress.XtraLayout
                     item.CaptionLabel.Bounds = New Rectangle(at.X, at.Y, captionWidth, Math.Max(item.Size.Height, 20))
                     item.CaptionLabel.Visible = shown AndAlso item.Visible
                 End If
-                If item.Size.Width > 0 Then c.Bounds = New Rectangle(at.X + captionWidth, at.Y, Math.Max(10, item.Size.Width - captionWidth), Math.Max(10, Math.Min(item.Size.Height, c.Height)))
+                ' The control fills its item after the caption, within the item's padding (2 on each side unless set).
+                Dim pad = item.Padding
+                If pad.Left = 0 AndAlso pad.Right = 0 AndAlso pad.Top = 0 AndAlso pad.Bottom = 0 Then pad = New Utils.Padding(2)
+                If item.Size.Width > 0 Then c.Bounds = New Rectangle(at.X + captionWidth + pad.Left, at.Y + pad.Top, Math.Max(10, item.Size.Width - captionWidth - pad.Left - pad.Right), Math.Max(10, item.Size.Height - pad.Top - pad.Bottom))
                 c.Visible = shown AndAlso item.Visible AndAlso item.ContentVisible
+            Next
+        End Sub
+
+        ''' <summary>A tabbed group shows a row of its pages' headers; a click on one shows that page below them.</summary>
+        Private Sub PlaceTabs(tabs As TabbedGroup, origin As Point, shown As Boolean)
+            tabs.Owner = Me
+            shown = shown AndAlso tabs.Visible
+            Dim pages = tabs.TabPages.OfType(Of LayoutGroup)().ToList()
+            Dim selected = If(tabs.SelectedTabPage, If(tabs.SelectedTabPageIndex >= 0 AndAlso tabs.SelectedTabPageIndex < pages.Count, pages(tabs.SelectedTabPageIndex), pages.FirstOrDefault()))
+            If tabs.Headers Is Nothing Then
+                tabs.Headers = New TabControl With {.TabStop = False}
+                AddHandler tabs.Headers.Selected, Sub(sender, e) tabs.SelectedTabPage = tabs.TabPages.OfType(Of LayoutGroup)().ElementAtOrDefault(e.TabPageIndex)
+                Controls.Add(tabs.Headers)
+            End If
+            Dim headers = tabs.Headers
+            If headers.TabCount <> pages.Count Then
+                headers.TabPages.Clear()
+                For Each p In pages
+                    headers.TabPages.Add(p.Text)
+                Next
+            End If
+            If selected IsNot Nothing AndAlso headers.SelectedIndex <> pages.IndexOf(selected) Then headers.SelectedIndex = pages.IndexOf(selected)
+            headers.Bounds = New Rectangle(origin.X, origin.Y, Math.Max(10, tabs.Size.Width), 22)
+            headers.Visible = shown AndAlso pages.Count > 0 AndAlso tabs.ShowTabHeader <> DefaultBoolean.False
+            Dim inner = origin
+            inner.Offset(2, 24)
+            For Each p In pages
+                PlaceGroup(p, inner, shown AndAlso p Is selected)
             Next
         End Sub
 

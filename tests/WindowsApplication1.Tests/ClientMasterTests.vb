@@ -229,9 +229,11 @@ Public Class ClientMasterTests
             Assert.Equal({"NSE/D/EX22"}, Rows(screen, "loUsrLDDetails", "grvwextrabrokerage", "CEXCHCODE", "CBOOKTYPE", "BROKCODE"))
             Assert.Equal({"NSE/F/CF22/G1"}, Rows(screen, "loUsrLDDetails", "grvwldcarryforbrokerage", "CEXCHCODE", "CBOOKTYPE", "BROKCODE", "CGROUPCODE"))
             Assert.Equal({"F22/T22NEW", "F23/T22NEWB"}, Rows(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "CTXTMFBROKERCODE"))
-            ' Escape leaves the client and empties its grids.
-            Press(screen, Keys.Escape)
+            ' Escape leaves the client, empties its grids and turns the L&D tab back to its first page, with no message.
+            Assert.Empty(Press(screen, Keys.Escape))
             Assert.Empty(Rows(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME"))
+            Dim ld = Member(Of Control)(screen, "loUsrLDDetails")
+            Assert.Same(Member(Of Object)(ld, "tabldbasicdetailsI"), Member(Of DevExpress.XtraLayout.TabbedGroup)(ld, "tabpageLD").SelectedTabPage)
         Finally
             Close(screen, menu)
             DeleteTestClients()
