@@ -900,6 +900,19 @@ Namespace DevExpress.XtraBars
                 Dim f = TryCast(_form, Form)
                 If f IsNot Nothing AndAlso TypeOf strip Is MenuStrip AndAlso f.MainMenuStrip Is Nothing Then f.MainMenuStrip = DirectCast(strip, MenuStrip)
             Next
+            Dim shownOn = If(TryCast(_form, Form), _form.FindForm())
+            If shownOn IsNot Nothing Then AddHandler shownOn.Shown, Sub() Restack()
+        End Sub
+
+        ''' <summary>Mono's X11 layer leaves the controls made before a form's bar docks under them, whatever the z-order
+        ''' says: once the form shows, each control beside the docks takes its place again (from the back, so that the
+        ''' order stays), and those that the form puts over its bars show above them.</summary>
+        Private Sub Restack()
+            For Each parent In DockControls.Select(Function(d) d.Parent).Where(Function(p) p IsNot Nothing).Distinct().ToList()
+                For Each c In parent.Controls.Cast(Of Control)().Reverse().ToList()
+                    c.BringToFront()
+                Next
+            Next
         End Sub
 
         Friend Shared Sub AddLink(target As ToolStripItemCollection, link As BarItemLink, inMenu As Boolean)
