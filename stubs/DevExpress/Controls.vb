@@ -73,6 +73,13 @@ Namespace DevExpress.XtraEditors
             _loaded = True
         End Sub
 
+        ''' <summary>A window that opens maximized takes the screen's working area even where no window manager
+        ''' maximizes it (Mono under a bare X server keeps its designed size).</summary>
+        Protected Overrides Sub OnShown(e As EventArgs)
+            If WindowState = FormWindowState.Maximized AndAlso TopLevel Then Bounds = Screen.FromControl(Me).WorkingArea
+            MyBase.OnShown(e)
+        End Sub
+
         ''' <summary>The designer's closing PerformLayout: a screen's constructor reads its own and its controls' names before Load.</summary>
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
             If Not _loaded Then
@@ -183,6 +190,21 @@ Namespace DevExpress.XtraEditors
         Public Property LineStyle As Drawing2D.DashStyle
         Public Property ToolTip As String
         Public Property ToolTipTitle As String
+
+        ''' <summary>A label that sizes itself to its text ends where a control beside it begins, once it shows: text
+        ''' measured in another font than the designer's (Mono's stand-in fonts, glyphs that no font here has) does not
+        ''' cover the editor that its caption names.</summary>
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            If Not AutoSize OrElse Parent Is Nothing Then Return
+            Dim right = Me.Right
+            For Each c As Control In Parent.Controls
+                If c IsNot Me AndAlso Not TypeOf c Is Label AndAlso c.Left > Left AndAlso c.Left < right AndAlso c.Top < Bottom AndAlso c.Bottom > Top Then right = c.Left
+            Next
+            If right = Me.Right Then Return
+            AutoSize = False
+            Width = right - Left
+        End Sub
     End Class
 
     ''' <summary>A panel; BorderStyle is the editors' border kind.</summary>
