@@ -311,9 +311,13 @@ Namespace DevExpress.XtraPrinting
             End Try
         End Sub
 
-        ''' <summary>Shows the rows in a preview window.</summary>
+        ''' <summary>Shows the rows in a preview window, which its Close button, Escape and Alt+F4 close (no window
+        ''' manager gives it a title bar under a bare X server).</summary>
         Public Sub ShowPreview(caption As String)
-            Using f As New Form With {.Text = If(String.IsNullOrEmpty(caption), "Preview", caption), .Size = New Size(900, 600), .StartPosition = FormStartPosition.CenterScreen}
+            Using f As New Form With {.Text = If(String.IsNullOrEmpty(caption), "Preview", caption), .Size = New Size(900, 600), .StartPosition = FormStartPosition.CenterScreen, .KeyPreview = True}
+                Dim close As New Button With {.Text = "Close", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.Cancel}
+                f.CancelButton = close
+                AddHandler f.KeyDown, Sub(sender, e) If e.Alt AndAlso e.KeyCode = Keys.F4 Then f.Close()
                 Dim grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False}
                 Dim n = Math.Max(Headers.Count, If(Rows.Count = 0, 0, Rows.Max(Function(r) r.Count)))
                 For i = 0 To n - 1
@@ -323,6 +327,7 @@ Namespace DevExpress.XtraPrinting
                     grid.Rows.Add(r.Cast(Of Object).ToArray())
                 Next
                 f.Controls.Add(grid)
+                f.Controls.Add(close)
                 f.ShowDialog()
             End Using
         End Sub
