@@ -147,11 +147,22 @@ Friend Module ClientMasterLayout
         For Each c In loose
             items.Add(New DevExpress.XtraLayout.LayoutControlItem With {.Control = c, .Name = "lci" & c.Name})
         Next
-        For k = 0 To items.Count - 1
-            Dim item = items(k)
+        ' Three fields a row; a grid takes a row of its own, tall enough for its rows to be entered.
+        Dim y = 0, column = 0
+        For Each item In items
             item.TextVisible = False
-            item.Location = New Point((k Mod 3) * 330, (k \ 3) * 26)
-            item.Size = New Size(320, 24)
+            If TypeOf item.Control Is DevExpress.XtraGrid.GridControl Then
+                If column > 0 Then y += 26
+                item.Location = New Point(0, y)
+                item.Size = New Size(980, 160)
+                y += 166
+                column = 0
+            Else
+                item.Location = New Point(column * 330, y)
+                item.Size = New Size(320, 24)
+                column = (column + 1) Mod 3
+                If column = 0 Then y += 26
+            End If
             root.Items.Add(item)
         Next
         lc.Dock = DockStyle.Fill
