@@ -887,6 +887,9 @@ Namespace DevExpress.XtraBars
                 strip.Name = bar.BarName
                 strip.Text = bar.Text
                 strip.Visible = bar.Visible
+                ' The library draws a bar's items in its appearance's font, else in the default one (8.25 pt), not in
+                ' the larger menu font that Mono gives a strip.
+                strip.Font = If(bar.Appearance.Options.UseFont, bar.Appearance.Font, Control.DefaultFont)
                 Dim inMenu = TypeOf strip Is MenuStrip
                 For Each link In bar.ItemLinks
                     AddLink(strip.Items, link, inMenu)
@@ -906,12 +909,29 @@ Namespace DevExpress.XtraBars
 
         ''' <summary>Mono's X11 layer leaves the controls made before a form's bar docks under them, whatever the z-order
         ''' says: once the form shows, each control beside the docks takes its place again (from the back, so that the
-        ''' order stays), and those that the form puts over its bars show above them.</summary>
+        ''' order stays), and those that the form puts over its bars show above them. A top bar whose items would run
+        ''' under such a control ends where the control begins and wraps its other items into a row below, growing its
+        ''' dock (and the user control that holds it).</summary>
         Private Sub Restack()
             For Each parent In DockControls.Select(Function(d) d.Parent).Where(Function(p) p IsNot Nothing).Distinct().ToList()
                 For Each c In parent.Controls.Cast(Of Control)().Reverse().ToList()
                     c.BringToFront()
                 Next
+            Next
+            For Each dock In DockControls.Where(Function(d) d.Dock = DockStyle.Top AndAlso d.Parent IsNot Nothing)
+                Dim over = dock.Parent.Controls.Cast(Of Control)().Where(Function(c) c.Dock = DockStyle.None AndAlso c.Visible AndAlso c.Left > dock.Left AndAlso c.Bounds.IntersectsWith(dock.Bounds)).ToList()
+                Dim strips = dock.Controls.OfType(Of ToolStrip)().ToList()
+                If over.Count = 0 OrElse strips.Count = 0 Then Continue For
+                Dim limit = over.Min(Function(c) c.Left)
+                If strips.All(Function(t) t.Items.Cast(Of ToolStripItem)().Where(Function(i) i.Available).All(Function(i) dock.Left + t.Left + i.Bounds.Right <= limit)) Then Continue For
+                Dim before = dock.Height
+                dock.Padding = New Padding(0, 0, Math.Max(0, dock.Right - limit), 0)
+                For Each strip In strips
+                    strip.LayoutStyle = ToolStripLayoutStyle.Flow
+                Next
+                dock.PerformLayout()
+                Dim host = dock.Parent
+                If Not TypeOf host Is Form AndAlso host.Dock = DockStyle.Top AndAlso dock.Height > before Then host.Height += dock.Height - before
             Next
         End Sub
 
