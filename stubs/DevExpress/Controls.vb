@@ -73,6 +73,21 @@ Namespace DevExpress.XtraEditors
             _loaded = True
         End Sub
 
+        ''' <summary>Mono measures its stand-in fonts smaller than the designer's in one direction or both (a form
+        ''' designed at 8x18 measures 7x12): the form grows where Mono's text needs more room than the design gives, but
+        ''' is not squeezed below its designed size, where its fields would lie under one another.</summary>
+        Public Shadows Property AutoScaleMode As AutoScaleMode
+            Get
+                Return MyBase.AutoScaleMode
+            End Get
+            Set(value As AutoScaleMode)
+                MyBase.AutoScaleMode = value
+                Dim designed = AutoScaleDimensions
+                Dim current = CurrentAutoScaleDimensions
+                If value = AutoScaleMode.Font AndAlso designed.Width > 0 AndAlso designed.Height > 0 Then AutoScaleDimensions = New SizeF(Math.Min(designed.Width, current.Width), Math.Min(designed.Height, current.Height))
+            End Set
+        End Property
+
         ''' <summary>A window that opens maximized takes the screen's working area even where no window manager
         ''' maximizes it (Mono under a bare X server keeps its designed size).</summary>
         Protected Overrides Sub OnShown(e As EventArgs)
