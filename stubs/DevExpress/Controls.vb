@@ -73,6 +73,28 @@ Namespace DevExpress.XtraEditors
             _loaded = True
         End Sub
 
+        ''' <summary>Mono measures its stand-in fonts smaller than the designer's in one direction or both (a form
+        ''' designed at 8x18 measures 7x12): the form grows where Mono's text needs more room than the design gives, but
+        ''' is not squeezed below its designed size, where its fields would lie under one another.</summary>
+        Public Shadows Property AutoScaleMode As AutoScaleMode
+            Get
+                Return MyBase.AutoScaleMode
+            End Get
+            Set(value As AutoScaleMode)
+                MyBase.AutoScaleMode = value
+                Dim designed = AutoScaleDimensions
+                Dim current = CurrentAutoScaleDimensions
+                If value = AutoScaleMode.Font AndAlso designed.Width > 0 AndAlso designed.Height > 0 Then AutoScaleDimensions = New SizeF(Math.Min(designed.Width, current.Width), Math.Min(designed.Height, current.Height))
+            End Set
+        End Property
+
+        ''' <summary>A window that opens maximized takes the screen's working area even where no window manager
+        ''' maximizes it (Mono under a bare X server keeps its designed size).</summary>
+        Protected Overrides Sub OnShown(e As EventArgs)
+            If WindowState = FormWindowState.Maximized AndAlso TopLevel Then Bounds = Screen.FromControl(Me).WorkingArea
+            MyBase.OnShown(e)
+        End Sub
+
         ''' <summary>The designer's closing PerformLayout: a screen's constructor reads its own and its controls' names before Load.</summary>
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
             If Not _loaded Then
@@ -183,6 +205,21 @@ Namespace DevExpress.XtraEditors
         Public Property LineStyle As Drawing2D.DashStyle
         Public Property ToolTip As String
         Public Property ToolTipTitle As String
+
+        ''' <summary>A label that sizes itself to its text ends where a control beside it begins, once it shows: text
+        ''' measured in another font than the designer's (Mono's stand-in fonts, glyphs that no font here has) does not
+        ''' cover the editor that its caption names.</summary>
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            If Not AutoSize OrElse Parent Is Nothing Then Return
+            Dim right = Me.Right
+            For Each c As Control In Parent.Controls
+                If c IsNot Me AndAlso Not TypeOf c Is Label AndAlso c.Left > Left AndAlso c.Left < right AndAlso c.Top < Bottom AndAlso c.Bottom > Top Then right = c.Left
+            Next
+            If right = Me.Right Then Return
+            AutoSize = False
+            Width = right - Left
+        End Sub
     End Class
 
     ''' <summary>A panel; BorderStyle is the editors' border kind.</summary>
