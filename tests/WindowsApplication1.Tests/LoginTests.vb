@@ -98,8 +98,8 @@ Public Class LoginTests
     ''' to gCompanyinfo, whose 16th value, the first login's company code, the menu reads) nor shown a menu. The next
     ''' login, as that company's user, reads the company's LdMaster.ini (LoginLoaded).
     ''' </summary>
-    Friend Shared Sub StartingAs(code As String)
-        If code = Company Then Return
+    Friend Shared Sub StartingAs(code As String, Optional fresh As Boolean = False)
+        If code = Company AndAlso Not fresh Then Return
         Dim forms = Program.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
         forms.GetType().GetProperty("frmMenu").SetValue(forms, Nothing)
         CType(Global_("gCompanyinfo"), Microsoft.VisualBasic.Collection).Clear()

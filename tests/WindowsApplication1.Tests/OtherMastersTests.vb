@@ -13,7 +13,9 @@ Public Class OtherMastersTests
     ''' instance the screens name.
     ''' </summary>
     Friend Shared Function LoggedInMenu(Optional branch As Boolean = False, Optional company As String = "0010") As WindowsApplication1.frmMenu
-        LoginTests.StartingAs(company)
+        ' A new frmMenu after a Branch login, whose menu shows every item, and for the menu whose items are kept.
+        LoginTests.StartingAs(company, fresh:=branch OrElse BranchMenu OrElse Not Shown.ContainsKey(company))
+        BranchMenu = branch
         Using login As New WindowsApplication1.frmLogin()
             Dim ok As Boolean
             Dim shown = LoginTests.Answering(Sub()
@@ -47,6 +49,7 @@ Public Class OtherMastersTests
 
     ''' <summary>The items each seeded company's menu shows to its user (HO login).</summary>
     Private Shared ReadOnly Shown As New Dictionary(Of String, List(Of String))
+    Private Shared BranchMenu As Boolean
 
     ''' <summary>
     ''' The first seeded company, 0010 first, whose menu shows the item to its user: frmMenu's SetMenuDisplay shows some
