@@ -540,10 +540,14 @@ Public Class frmCourierMaster : Implements IMenuDetails
                 If (mCucat = "I") Or (mCucat = "U") Then RaiseEvent frmRefresh()
             ElseIf e.KeyCode = Keys.F1 Then
                 Help.ShowHelp(Me, Application.StartupPath & "\ZENSATRO.chm", HelpNavigator.TopicId, "2973")
-            ElseIf e.KeyCode = Keys.P Then
-                dnFillDisplay.Buttons.DoClick(dnFillDisplay.Buttons.Prev)
-            ElseIf e.KeyCode = Keys.N Then
-                dnFillDisplay.Buttons.DoClick(dnFillDisplay.Buttons.Next)
+            ElseIf mCucat <> "I" And mCucat <> "U" Then
+                ' P and N step through the couriers only outside add and edit, so a name typed
+                ' with a P or an N doesn't move to another courier, which the save then changes.
+                If e.KeyCode = Keys.P Then
+                    dnFillDisplay.Buttons.DoClick(dnFillDisplay.Buttons.Prev)
+                ElseIf e.KeyCode = Keys.N Then
+                    dnFillDisplay.Buttons.DoClick(dnFillDisplay.Buttons.Next)
+                End If
             End If
         Catch loExp As Exception
             CatchOperations(loExp, Me)

@@ -276,6 +276,33 @@ Public Class OtherMastersTests
         End Try
     End Sub
 
+    ''' <summary>A courier's name typed with a P (or an N) while it is edited moves to no other courier, whose save it would be.</summary>
+    <Fact>
+    Public Sub CourierEditKeepsItsCourierWhileItsNameIsTyped()
+        Dim opened = Me.Opened("mnuCouriermast", "frmCourierMaster")
+        Dim screen = opened.Screen
+        Try
+            Click(screen, "Add")
+            Type(screen, "ctxtCourierCode", "CR7")
+            Type(screen, "ctxtCourierName", "Pony")
+            Click(screen, "Save")
+            Click(screen, "Browse", pick:="CR7")
+            Click(screen, "Edit")
+            ' P pressed in the name box: the screen's key preview sees it before the box does.
+            Dim name As Control = Member(screen, "ctxtCourierName")
+            Dim key = Message.Create(name.Handle, &H100, New IntPtr(Keys.P), IntPtr.Zero)
+            GetType(Control).GetMethod("ProcessKeyMessage", Any).Invoke(name, {key})
+            Assert.Equal("CR7", CStr(Member(screen, "ctxtCourierCode").Text))
+            Type(screen, "ctxtCourierName", "Pony Express")
+            Click(screen, "Save")
+            Assert.Equal("PONY EXPRESS", CStr(Rows("select upper(ccouriername) from tblcourier where ccouriercode = 'CR7'").Rows(0)(0)))
+            Assert.Equal(0, Rows("select 1 from tblcourier where upper(ccouriername) = 'PONY EXPRESS' and ccouriercode <> 'CR7'").Rows.Count)
+            Click(screen, "Delete")
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the reject reason master adds, finds and deletes a reason through the service's host.</summary>
     <Fact>
     Public Sub BranchLoginSavesFindsAndDeletesThroughTheService()
