@@ -33,8 +33,9 @@ Public Class frmCommoditymaster
     Dim LnRetval As String = ""
     Dim mcUact As String
     Dim lodatatable As New DataTable
-    Dim mcExchange As String
-    Dim mcCommodityItem As String
+    ' Empty until an item is loaded or browsed: a save on a screen that opened on no item shows none again.
+    Dim mcExchange As String = ""
+    Dim mcCommodityItem As String = ""
 
     Private Sub frmCommoditymaster_frmAdd() Handles Me.frmAdd
 

@@ -180,7 +180,9 @@ Public Class LdOtherMastersTests
             Toolbar(screen, "brMainMenu", "Add")
             Member(screen, "leExchange").EditValue = "MCX"
             Member(screen, "ctxtCommodityitem").Text = "gold"
-            Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            ' Opened on no item, the save shows none again, with no error.
+            Dim saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
+            Assert.False(saved.Any(Function(m) m.Contains("Object reference")), String.Join(" | ", saved))
             Assert.Equal(1L, CLng(Scalar("select count(*) from tblcommodityitem where cexchangecode = 'MCX' and ccommodityitem = 'GOLD'")))
             Toolbar(screen, "brMainMenu", "Add")
             Member(screen, "leExchange").EditValue = "MCX"
