@@ -16,6 +16,10 @@ BEGIN
   IF icuact = 'D' THEN
     DELETE FROM zensatro.tblcommodityitem WHERE cexchangecode = icexchange AND upper(trim(ccommodityitem)) = upper(trim(iccommodityitem));
     oresult := '99Commodity Item Deleted';
+  -- The screen's own check compares the item as typed with the kept (upper-case) ones, so a lower-case one reaches here.
+  ELSIF EXISTS (SELECT 1 FROM zensatro.tblcommodityitem WHERE cexchangecode = icexchange
+                AND upper(trim(ccommodityitem)) = upper(trim(iccommodityitem))) THEN
+    oresult := '01Details already Exist';
   ELSE
     INSERT INTO zensatro.tblcommodityitem VALUES (icexchange, upper(trim(iccommodityitem)));
     oresult := '99Commodity Item Saved';

@@ -190,6 +190,11 @@ Public Class LdOtherMastersTests
             Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "OK"), Function(m) m.EndsWith("Details already Exist"))
             Toolbar(screen, "brMainMenu", "Add")
             Member(screen, "leExchange").EditValue = "MCX"
+            Member(screen, "ctxtCommodityitem").Text = "gold"
+            Assert.Contains(Toolbar(screen, "brMainMenu", "Save", "Yes", "OK"), Function(m) m.EndsWith("Details already Exist"))
+            Assert.Equal(1L, CLng(Scalar("select count(*) from tblcommodityitem where ccommodityitem = 'GOLD'")))
+            Toolbar(screen, "brMainMenu", "Add")
+            Member(screen, "leExchange").EditValue = "MCX"
             Member(screen, "ctxtCommodityitem").Text = "silver"
             Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             CloseAll(menu)
