@@ -26,9 +26,11 @@ CREATE TABLE ldbo.tbldepositorymaster (
   PRIMARY KEY (cinternalcode, cfirmnumber));
 GRANT ALL ON ldbo.tbldepositorymaster TO dba;
 GRANT ALL ON ldbo.sq_nsdlcdsldpuniquenumber TO dba;
--- The screen's load shows the first participant, so one stands here (its internal code drawn from the sequence).
-INSERT INTO ldbo.tbldepositorymaster (cfirmnumber, cinternalcode, cdpcode, cdepositoryname, cdepository, caddress1, npincode)
-  VALUES ('1', nextval('ldbo.sq_nsdlcdsldpuniquenumber')::varchar, 'IN300100', 'National Depository Participant', 'NSDL', '1 Fort Road', 400001);
+-- The screen's load shows the first participant, so one stands here (its internal code drawn from the sequence); its
+-- empty fields hold a blank, as the screen's save writes them: its display trims each column and stops on a null one.
+INSERT INTO ldbo.tbldepositorymaster
+  SELECT '1', nextval('ldbo.sq_nsdlcdsldpuniquenumber')::varchar, ' ', 'IN300100', 'National Depository Participant', 'NSDL', ' ', ' ',
+         '1 Fort Road', ' ', ' ', ' ', ' ', 400001, ' ', ' ', ' ', ' ', ' ', ' ';
 
 -- Add ("I": a row for each firm of the comma-ended list, under the internal code the screen drew last), change ("U")
 -- or delete ("D") the participant's rows of the listed firms.

@@ -182,7 +182,10 @@ Public Class LdGeneralMastersTests
             Assert.Equal("Central Depository Participant", Field(screen, "cCtxtDpName").Text)
             Click(screen, "Edit", "OK")
             Field(screen, "cCtxtDpName").Text = "Renamed Participant"
-            Assert.Contains("ZENSATRO -Depository Master: Record Updated Successfully", Click(screen, "Save", "Yes"))
+            ' The update then shows the first participant (db/117's), whose empty fields it trims with no error.
+            Dim updated = Click(screen, "Save", "Yes")
+            Assert.Contains("ZENSATRO -Depository Master: Record Updated Successfully", updated)
+            Assert.False(updated.Any(Function(m) m.Contains("DBNull")), String.Join(" | ", updated))
             ' Browse shows the participant of the firm of its row: the change is that firm's.
             grid = Rows(Field(screen, "grConDepository"))
             Assert.Equal(1, grid.Select("[DP Code] = 'IN300999' AND [Depository Name] = 'Renamed Participant'").Length)
