@@ -328,3 +328,54 @@ BEGIN
     oresult := CASE WHEN n = 0 THEN 'Error: No such account group for the selected firms.' ELSE 'OK|Deleted Successfully' END;
   END IF;
 END $$;
+
+-- Debarred entity master (frmLDDebarredEntityMaster): its entities, one row per firm, under a code drawn on add.
+-- sp_lddebardentity adds ("I": the entity in each firm of the comma-ended list), changes ("U") or deletes ("D") the
+-- entity's rows of the listed firms; the dates come as dd-Mon-yyyy text.
+CREATE SEQUENCE ldbo.sq_lddebarredcode;
+CREATE TABLE ldbo.tbldebarredentity (
+  cfirmnumber varchar(10), cdebarredcode varchar(20), caccountname varchar(100), caddress1 varchar(100), caddress2 varchar(100),
+  caddress3 varchar(100), ccity varchar(50), npincode numeric, ctelephone1 varchar(30), ctelephone2 varchar(30), dstartdate date,
+  denddate date, cpannumber varchar(10), cfirstname varchar(50), csecondname varchar(50), clastname varchar(50),
+  creasonfordebarred varchar(200), cdebarmentactionby varchar(50), cotherdebarmentactionby varchar(50),
+  cdebarredentrybasis varchar(50), cordersource varchar(50), corderno varchar(50), dorderdate date, cpenalty varchar(50),
+  cclientcode varchar(20), cbankaccountnumber varchar(30), cregistrationnumber varchar(30), ddateofbirth date,
+  craisedby varchar(50), capprovedby varchar(50), cremarks varchar(200), PRIMARY KEY (cfirmnumber, cdebarredcode));
+GRANT ALL ON ldbo.tbldebarredentity TO dba;
+GRANT ALL ON ldbo.sq_lddebarredcode TO dba;
+
+CREATE PROCEDURE zensatro.sp_lddebardentity(OUT oresult varchar, IN icfirmnumber varchar, IN icdebarredcode varchar,
+  IN icaccountname varchar, IN icaddress1 varchar, IN icaddress2 varchar, IN icaddress3 varchar, IN iccity varchar,
+  IN inpincode numeric, IN ictelephone1 varchar, IN ictelephone2 varchar, IN idstartdate varchar, IN idenddate varchar,
+  IN icpannumber varchar, IN icfirstname varchar, IN icsecondname varchar, IN iclastname varchar, IN icreason varchar,
+  IN icuseraction varchar, IN icdebarmentactionby varchar, IN icotherdebarmentactionby varchar, IN icdebarredentrybasis varchar,
+  IN icordersource varchar, IN icorderno varchar, IN idorderdate varchar, IN icpenalty varchar, IN icclientcode varchar,
+  IN icbankaccountnumber varchar, IN icregistrationnumber varchar, IN iddateofbirth varchar, IN icraisedby varchar,
+  IN icapprovedby varchar, IN icremarks varchar)
+LANGUAGE plpgsql AS $$
+DECLARE
+  firms varchar[] := array_remove(string_to_array(regexp_replace(coalesce(icfirmnumber, ''), '\s', '', 'g'), ','), '');
+  code varchar := trim(coalesce(icdebarredcode, ''));
+  n integer;
+BEGIN
+  IF cardinality(firms) = 0 THEN oresult := '01~Select a firm.'; RETURN; END IF;
+  IF icuseraction = 'D' THEN
+    DELETE FROM ldbo.tbldebarredentity WHERE cdebarredcode = code AND cfirmnumber = ANY (firms);
+    GET DIAGNOSTICS n = ROW_COUNT;
+    oresult := CASE WHEN n = 0 THEN '01~No record found to Delete.' ELSE '99~Deleted Successfully.' END;
+    RETURN;
+  END IF;
+  IF icuseraction = 'I' THEN
+    code := nextval('ldbo.sq_lddebarredcode')::varchar;
+  ELSE
+    DELETE FROM ldbo.tbldebarredentity WHERE cdebarredcode = code AND cfirmnumber = ANY (firms);
+  END IF;
+  INSERT INTO ldbo.tbldebarredentity
+    SELECT f, code, trim(icaccountname), icaddress1, icaddress2, icaddress3, iccity, inpincode, ictelephone1, ictelephone2,
+           to_date(idstartdate, 'DD-Mon-YYYY'), to_date(idenddate, 'DD-Mon-YYYY'), icpannumber, icfirstname, icsecondname,
+           iclastname, icreason, icdebarmentactionby, icotherdebarmentactionby, icdebarredentrybasis, icordersource, icorderno,
+           to_date(idorderdate, 'DD-Mon-YYYY'), icpenalty, icclientcode, icbankaccountnumber, icregistrationnumber,
+           to_date(iddateofbirth, 'DD-Mon-YYYY'), icraisedby, icapprovedby, icremarks
+    FROM unnest(firms) f;
+  oresult := CASE WHEN icuseraction = 'I' THEN '99~Saved Successfully.' ELSE '99~Updated Successfully.' END;
+END $$;

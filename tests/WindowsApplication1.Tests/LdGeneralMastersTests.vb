@@ -204,6 +204,46 @@ Public Class LdGeneralMastersTests
     End Sub
 
     <Fact>
+    Public Sub DebarredEntityMasterAddsChangesAndDeletesAnEntityOfTwoFirms()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldDebarredEntityMast", Any).GetValue(menu)
+        Dim open = Function() As Form
+                       Assert.Empty(Replying("OK", Sub()
+                                                       item.PerformClick()
+                                                       Application.DoEvents()
+                                                   End Sub))
+                       Return menu.MdiChildren.Single(Function(f) f.GetType().Name = "frmLDDebarredEntityMaster")
+                   End Function
+        Try
+            Dim screen = open()
+            Click(screen, "Add", "OK")
+            Field(screen, "CmbFirmNumber").EditValue = "1, 2"
+            Field(screen, "cTxtEntityName").Text = "RAMESH TRADERS"
+            Field(screen, "cTxtReason").Text = "SEBI ORDER"
+            Assert.Contains("ZENSATRO -Debarred Entity Master: Saved Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Equal(2L, CLng(Scalar("select count(*) from ldbo.tbldebarredentity where caccountname = 'RAMESH TRADERS' and dstartdate = current_date")))
+            screen.Dispose()
+            item.Enabled = True
+
+            ' Opened again, it shows the entity in both firms; Edit changes it in the firms ticked, Delete removes it.
+            screen = open()
+            Assert.Equal(2, Rows(Field(screen, "grConDebbaredEntity")).Rows.Count)
+            Assert.Equal("RAMESH TRADERS", Field(screen, "cTxtEntityName").Text)
+            Click(screen, "Edit", "OK")
+            Field(screen, "cTxtMiddleName").Text = "KUMAR"
+            Assert.Contains("ZENSATRO -Debarred Entity Master: Updated Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Equal(2L, CLng(Scalar("select count(*) from ldbo.tbldebarredentity where csecondname = 'KUMAR'")))
+            Assert.Contains("ZENSATRO -Debarred Entity Master: Deleted Successfully.", Click(screen, "Delete", "Yes"))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.tbldebarredentity")))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TradingMemberMasterAddsFindsChangesAndDeletesAClientCode()
         Dim menu = LoggedInMenu()
         Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuTradingMemberDetails", Any).GetValue(menu)
