@@ -543,7 +543,8 @@ Namespace DevExpress.XtraEditors.Mask
                     Return Decimal.TryParse(text, d)
                 Case MaskType.RegEx, MaskType.Regular
                     If String.IsNullOrEmpty(EditMask) Then Return True
-                    If complete Then Return System.Text.RegularExpressions.Regex.IsMatch(text, "^(?:" & EditMask & ")$")
+                    ' The library's masks have no back-references: an escaped digit ("\8") is that digit.
+                    If complete Then Return System.Text.RegularExpressions.Regex.IsMatch(text, "^(?:" & System.Text.RegularExpressions.Regex.Replace(EditMask, "(?<!\\)\\([0-9])", "$1") & ")$")
                     Return True
                 Case MaskType.DateTime, MaskType.DateTimeAdvancingCaret
                     If Not complete Then Return True
