@@ -117,6 +117,12 @@ Namespace DevExpress.XtraEditors
             Return True
         End Function
 
+        ''' <summary>Sets the value without raising its change events, as a change of the Properties does.</summary>
+        Protected Sub SetValueQuietly(value As Object)
+            _value = value
+            UpdateDisplay()
+        End Sub
+
         Protected Overrides Sub OnMouseWheel(e As MouseEventArgs)
             MyBase.OnMouseWheel(e)
             Item.RaiseMouseWheel(Me, e)
@@ -1196,6 +1202,13 @@ Namespace DevExpress.XtraEditors
 
         Public Sub RefreshEditValue()
             ChangeEditValue(Joined(), True)
+        End Sub
+
+        ''' <summary>Items filled from a data source are ticked as the value names them, and the value is the items ticked: an
+        ''' empty value becomes "" (no change to its handlers), which screens read as text (cboUser.EditValue.ToString()).</summary>
+        Friend Sub ItemsFilled()
+            CheckFrom(EditValue)
+            If EditValue Is Nothing OrElse TypeOf EditValue Is DBNull Then SetValueQuietly(Joined()) Else ChangeEditValue(Joined(), True)
         End Sub
 
         Public Sub New()

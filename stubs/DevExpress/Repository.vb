@@ -604,6 +604,7 @@ Namespace DevExpress.XtraEditors.Repository
                     Items.Add(New CheckedListBoxItem(v, Convert.ToString(d)))
                 Next
             End If
+            TryCast(OwnerEdit, CheckedComboBoxEdit)?.ItemsFilled()
             OnChanged()
         End Sub
 

@@ -1,0 +1,9 @@
+-- What a user's jobs read that no earlier seed holds.
+-- Account summary (frmRptAccountSummary): a client of firm 1's report branch RB1 (zone RZ1, region RR1, db/129) made by
+-- CCMADMIN (kept padded to ten characters, as the report joins it), punched and opened on 15/01/2025, rejected that day,
+-- with its inward form.
+INSERT INTO tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, daccountopendon, dfirsttransmitdate, cmaker)
+  VALUES (16401, 'ACSUM1', 'SUMMARY CLIENT', 1, 'T', date '2025-01-15', date '2025-01-15', 'CCMADMIN  ');
+INSERT INTO tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (16401, '1', 'RB1');
+INSERT INTO tblauditclmast (ncommonclientnumber, dmoddate, coldformstatus, cnewformstatus) VALUES (16401, date '2025-01-15', 'P', 'R');
+INSERT INTO tblclientinward (cclientcode, naccounttype, cbranchcode, cmaker, cdoctype, dentrydate) VALUES ('ACSUM1', 1, 'RB1', 'CCMADMIN  ', 1, date '2025-01-15');
