@@ -1,7 +1,7 @@
 ' Stand-in for Oracle.ManagedDataAccess over Npgsql: the one place where the Oracle SQL the project
 ' sends is put into PostgreSQL's form (orafce gives Oracle's functions and DUAL). Only what the
 ' project's SQL needs: ":name" binds, a quoted name in capitals (the unquoted name), "(+)" outer joins, LISTAGG … WITHIN GROUP,
-' TABLE(CAST(MULTISET(SELECT LEVEL FROM DUAL CONNECT BY LEVEL <= n) AS type)) (the numbers 1 to n as column_value), PIVOT, a subquery in FROM without a name, '' as a DECODE default, an NVL fallback or a selected column is NULL, a whole number selected as a column is a NUMBER (Decimal, as Oracle gives it), sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, database links
+' TABLE(CAST(MULTISET(SELECT LEVEL FROM DUAL CONNECT BY LEVEL <= n) AS type)) (the numbers 1 to n as column_value), PIVOT, a subquery in FROM without a name, '' as a DECODE default, an NVL fallback or a selected column is NULL, a whole number selected as a column is a NUMBER (Decimal, as Oracle gives it), sequence.NEXTVAL/CURRVAL (also over a link), SYSDATE, ROWNUM, IN with one literal and no brackets, database links
 ' (every link points at this database: table@link names the table in the schema of the link's user, user_db_links) and the names of packaged procedures. String
 ' literals, other quoted names and comments are left as they are.
 Imports System.Text
@@ -20,6 +20,7 @@ Namespace Oracle.ManagedDataAccess.Client
             (New Regex("(?<![\w.])SYSDATE\b(?!\s*\()", RegexOptions.IgnoreCase), "oracle.sysdate()"),
             (New Regex("(?<![\w.])ROWNUM\s*>\s*0\b", RegexOptions.IgnoreCase), "1 = 1"),
             (New Regex("(?<![\w.$#])MINUS(?![\w$#])", RegexOptions.IgnoreCase), "EXCEPT"),
+            (New Regex("(?<![\w.$#])IN\s*(\x01\d+\x02)", RegexOptions.IgnoreCase), "IN ($1)"),
             (New Regex("(?<=[\w$#""])@\s*[A-Za-z_][\w$#]*"), ""),
             (New Regex("(?<=(?:\bSELECT(?:\s+DISTINCT)?|,)\s*)(\d+)(?=\s+AS\b)", RegexOptions.IgnoreCase), "$1::numeric"),
             (New Regex("(?<![\w.$#:])(\d+(?:\.\d+)?)(?=(?![eE]\d)[A-Za-z_])"), "$1 ")}

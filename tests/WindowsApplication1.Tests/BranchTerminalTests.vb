@@ -270,6 +270,8 @@ Public Class BranchTerminalTests
                                      Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmbFirmNumber").EditValue = "1"
                                      Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leexchangeCode").EditValue = "NSE"
                                      Field(Of Control)(screen, "cTxtTerminalNo").Text = "T0002"
+                                     ' Leaving the terminal box checks it against the firms' terminals of the exchange.
+                                     Field(Of DevExpress.XtraEditors.BaseEdit)(screen, "cTxtTerminalNo").DoValidate()
                                      Field(Of Control)(screen, "cTxtIncludeExcludeCode").Text = "INC01"
                                      Field(Of Control)(screen, "cTxtJobbingClient").Text = "C0001"
                                      Field(Of Control)(screen, "cTxtDeliveryCode").Text = "D0001"
@@ -293,6 +295,7 @@ Public Class BranchTerminalTests
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
+        Assert.DoesNotContain(shown, Function(m) m.Contains("ORA-"))
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("T0002", terminals)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Updated Successfully")), String.Join(vbLf, shown))
