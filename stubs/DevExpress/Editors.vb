@@ -1500,6 +1500,14 @@ Namespace DevExpress.XtraEditors
             Return EditValue
         End Function
 
+        ''' <summary>The one plain button a designer gives a spin editor stands for its up and down buttons, shown already.</summary>
+        Protected Friend Overrides Sub OnPropertiesChanged()
+            For Each b In Properties.Buttons.Where(Function(x) x.Kind = ButtonPredefines.Ellipsis)
+                b.Visible = False
+            Next
+            MyBase.OnPropertiesChanged()
+        End Sub
+
         Protected Overrides Sub OnButtonClick(e As ButtonPressedEventArgs)
             If e.Button.Kind = ButtonPredefines.SpinUp Then Value += Properties.Increment
             If e.Button.Kind = ButtonPredefines.SpinDown Then Value -= Properties.Increment
