@@ -7,3 +7,7 @@ INSERT INTO tblclmast (ncommonclientnumber, cclientcode, cclientname, naccountty
 INSERT INTO tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (16401, '1', 'RB1');
 INSERT INTO tblauditclmast (ncommonclientnumber, dmoddate, coldformstatus, cnewformstatus) VALUES (16401, date '2025-01-15', 'P', 'R');
 INSERT INTO tblclientinward (cclientcode, naccounttype, cbranchcode, cmaker, cdoctype, dentrydate) VALUES ('ACSUM1', 1, 'RB1', 'CCMADMIN  ', 1, date '2025-01-15');
+-- Modify Upload and View Document (frmUploadDocuments): the CKYC modification 7 of the scanned client SCAN01 (db/143), whose
+-- number the user types to upload its documents.
+INSERT INTO zensatro.tblckycupdated (nedittrannumber, ncommonclientnumber, nholder, dupdatedon, cmaker, cstatusflag)
+  VALUES (7, 14301, 1, now(), 'CCMADMIN', 'U');

@@ -189,7 +189,8 @@ Public Class ScanTests
     ''' <summary>Upload documents: a client code brings the client and its KRA category's CKYC documents; the file picked
     ''' for a document is sent by FTP and, on Yes, kept by SP_SCANDOCUMENT (db/143) and listed back from the database
     ''' with its bytes; on a Branch login through the service's host. Modify upload documents keeps it under the
-    ''' modification number typed (sp_modifyscandocument) and lists that modification's documents.</summary>
+    ''' modification number typed (sp_modifyscandocument), which brings its client (db/164), and lists that
+    ''' modification's documents.</summary>
     <Theory>
     <InlineData("mnuUploadDocuments", False)>
     <InlineData("mnuUploadDocuments", True)>
@@ -207,7 +208,11 @@ Public Class ScanTests
                 Field(f, "ctxtClientCode").Text = "SCAN01"
                 Quiet(Picking(Nothing, Sub() handler("ctxtClientCode_Validated", EventArgs.Empty)))
                 Assert.Equal("SUNIL KAMAT", CStr(Field(f, "ctxtClientName").Text).Trim())
-                If item = "mnuModifyUploadDocuments" Then Field(f, "ctxtTranNumber").Text = "7"
+                If item = "mnuModifyUploadDocuments" Then
+                    Field(f, "ctxtTranNumber").Text = "7"
+                    Quiet(Picking(Nothing, Sub() handler("ctxtTranNumber_Validated", EventArgs.Empty)))
+                    Assert.Equal("SCAN01", CStr(Field(f, "ctxtClientCode").Text).Trim())
+                End If
                 Field(f, "leDocId").EditValue = "1"
                 Assert.Equal("PAN CARD", CStr(Field(f, "leDocId").Text))
                 Quiet(Picking(file, Sub() handler("btnLoadDoc_ButtonClick", Nothing)))
