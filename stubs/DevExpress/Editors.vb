@@ -117,6 +117,12 @@ Namespace DevExpress.XtraEditors
             Return True
         End Function
 
+        ''' <summary>Sets the value without raising its change events, as a change of the Properties does.</summary>
+        Protected Sub SetValueQuietly(value As Object)
+            _value = value
+            UpdateDisplay()
+        End Sub
+
         Protected Overrides Sub OnMouseWheel(e As MouseEventArgs)
             MyBase.OnMouseWheel(e)
             Item.RaiseMouseWheel(Me, e)
@@ -1198,6 +1204,13 @@ Namespace DevExpress.XtraEditors
             ChangeEditValue(Joined(), True)
         End Sub
 
+        ''' <summary>Items filled from a data source are ticked as the value names them, and the value is the items ticked: an
+        ''' empty value becomes "" (no change to its handlers), which screens read as text (cboUser.EditValue.ToString()).</summary>
+        Friend Sub ItemsFilled()
+            CheckFrom(EditValue)
+            If EditValue Is Nothing OrElse TypeOf EditValue Is DBNull Then SetValueQuietly(Joined()) Else ChangeEditValue(Joined(), True)
+        End Sub
+
         Public Sub New()
             AddHandler MaskBox.MouseDown, Sub() If Not IsPopupOpen Then ShowPopup()
         End Sub
@@ -1486,6 +1499,14 @@ Namespace DevExpress.XtraEditors
             If Decimal.TryParse(text, d) Then Return Clamp(d)
             Return EditValue
         End Function
+
+        ''' <summary>The one plain button a designer gives a spin editor stands for its up and down buttons, shown already.</summary>
+        Protected Friend Overrides Sub OnPropertiesChanged()
+            For Each b In Properties.Buttons.Where(Function(x) x.Kind = ButtonPredefines.Ellipsis)
+                b.Visible = False
+            Next
+            MyBase.OnPropertiesChanged()
+        End Sub
 
         Protected Overrides Sub OnButtonClick(e As ButtonPressedEventArgs)
             If e.Button.Kind = ButtonPredefines.SpinUp Then Value += Properties.Increment
