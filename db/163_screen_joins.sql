@@ -13,3 +13,6 @@ BEGIN
   OPEN ocursor FOR SELECT cdpid AS "DPID" FROM dpnsdl.tblcompanymaster ORDER BY nfirmnumber;
 END $$;
 GRANT EXECUTE ON PROCEDURE zensatro.cdsldpid_get(), zensatro.nsdldpid_get() TO dba;
+-- The client master's A/c type look-up (FrmClientMaster_New.AcType.vb) lists serial 2 of the other program's account
+-- details (cmstbllaccountdet: name and code); here they are this program's account types, which Client Verify lists.
+CREATE VIEW zensatro.cmstbllaccountdet AS SELECT caccountdesc AS cacname, naccounttype AS actcode, 2 AS nslno FROM zensatro.tblaccounttype;

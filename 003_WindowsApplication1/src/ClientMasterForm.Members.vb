@@ -128,6 +128,26 @@ Friend Module ClientMasterFormGlobals
     End Sub
 End Module
 
+''' <summary>The other program's connection settings and query helper that the A/c type look-up (leAcType_HandleCreated,
+''' FrmClientMaster_New.AcType.vb) passes: its queries go unencrypted (gInt_ENcryp 0) over this program's own connection,
+''' and its errors to this program's error handler.</summary>
+Friend Module ClientMasterAcTypeGlobals
+    Friend gInt_ENcryp As Integer
+    Friend gStr_ADON_SqlQuery As String = ""
+    Friend gCon_Create As Object
+    Friend gTrn_Trans As Object
+    Friend gCint_CommonTimeOut As Integer() = {0}
+
+    ''' <summary>The query's rows through this program's LD_DataTable; a query that fails gives its error in pcError and no rows.</summary>
+    Friend Function GetAdapter(ByVal pcSql As String, ByVal poConnection As Object, ByVal poTransaction As Object, ByVal pnTimeOut As Integer, ByRef pcError As String, ByVal pnEncrypt As Integer) As DataTable
+        Return clsCore.GetDataTable(pcSql, "", "", "", pcError, pnEncrypt)
+    End Function
+
+    Friend Sub dispExcepMsg(ByVal ex As Exception, ByVal frm As Object)
+        CatchOperations(ex, frm)
+    End Sub
+End Module
+
 ''' <summary>The other program's menu host, through which the keyboard piece names the menu items that open the
 ''' client master: this program's menu form.</summary>
 Partial Friend NotInheritable Class Globals

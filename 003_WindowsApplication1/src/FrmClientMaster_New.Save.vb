@@ -9,12 +9,15 @@
 Imports DevExpress.XtraEditors
 
 Partial Public Class FrmClientMaster_New
-    ''' <summary>Clears the tabs and frees the client code for a new client.</summary>
+    ''' <summary>Clears the tabs and frees the client code and its A/c type for a new client (the A/c type as the other
+    ''' program's new mode, FrmClientMaster_New.9, frees it, to be picked from its list, not typed).</summary>
     Friend Sub NewClient() Handles Me.btnNew
         ESCfee()
         mstrOpenMode = g_str_New
         EnableDisablegrids(True)
         ctxtClientCode.Enabled = True
+        leAcType.Enabled = True
+        leAcType.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
         ctxtClientCode.Focus()
     End Sub
 
@@ -89,6 +92,7 @@ Partial Public Class FrmClientMaster_New
             SaveTabFields()
             mstrOpenMode = ""
             ctxtClientCode.Enabled = False
+            leAcType.Enabled = False
             EnableDisablegrids(False)
         Else
             ctxtClientCode.Focus()
@@ -105,11 +109,12 @@ Partial Public Class FrmClientMaster_New
         If lcResult.StartsWith("99") Then ESCfee()
     End Sub
 
-    ''' <summary>Escape's reset: clears every tab, locks the client code and leaves the open mode.</summary>
+    ''' <summary>Escape's reset: clears every tab, locks the client code and its A/c type and leaves the open mode.</summary>
     Friend Sub ESCfee()
         Call New LDcommonFunctions().LD_ClearControls(Me)
         ShowClientGrids("")
         ctxtClientCode.Enabled = False
+        leAcType.Enabled = False
         mstrOpenMode = ""
     End Sub
 

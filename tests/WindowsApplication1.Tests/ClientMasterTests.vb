@@ -237,6 +237,42 @@ Public Class ClientMasterTests
         End Try
     End Sub
 
+    ''' <summary>New (Ctrl+N) frees the A/c type, whose list holds the account types; a client saved (Ctrl+S) with the one
+    ''' picked is kept with it, and Client Verify lists it under that type.</summary>
+    <Fact>
+    Public Sub NewClientIsSavedWithItsAccountTypeAndListedByClientVerify()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Dim verify As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+        Try
+            Press(screen, Keys.Control Or Keys.N)
+            Dim acType = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType")
+            Assert.True(acType.Enabled)
+            acType.EditValue = acType.Properties.GetKeyValueByDisplayText("CDSL and Trading Client")
+            Member(Of Control)(screen, "ctxtClientCode").Text = "T22ACT"
+            Field(screen, "loUsrGenInfo", "ctxtGenfirstname").Text = "ANITA"
+            Assert.Equal({"Client T22ACT Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            Assert.False(acType.Enabled)
+            Assert.Equal(3, CInt(OtherMastersTests.Rows("select naccounttype from tblclmast where cclientcode = 'T22ACT'").Rows(0)(0)))
+            Close(screen, menu)
+            screen = Nothing
+            verify = OtherMastersTests.Opened("VerifyInfi", "frmClientVerify")
+            Dim type = OtherMastersTests.Member(Of DevExpress.XtraEditors.LookUpEdit)(verify.Screen, "leAcctType")
+            OtherMastersTests.Doing(Sub()
+                                        type.EditValue = 3
+                                        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(type, {New System.ComponentModel.CancelEventArgs()})
+                                        OtherMastersTests.Member(Of DevExpress.XtraEditors.SimpleButton)(verify.Screen, "cmdRefresh").PerformClick()
+                                    End Sub)
+            Assert.True(OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(verify.Screen, "grVwVerifyClient").LocateByValue("CCLIENTCODE", "T22ACT") >= 0)
+        Finally
+            If screen IsNot Nothing Then Close(screen, menu)
+            If verify.Screen IsNot Nothing Then OtherMastersTests.Leave(verify)
+            DeleteTestClients()
+        End Try
+    End Sub
+
     ''' <summary>A new client's bank accounts and DP account on the L&amp;D tab (Ctrl+N, Ctrl+S) are kept under its firm in
     ''' the client tables the reports read, and found again with the client (Ctrl+E).</summary>
     <Fact>
