@@ -59,6 +59,10 @@ Partial Public Class FrmClientMaster_New
         ClientMasterLayout.Fields(loUsrLDDetails.grVwldbankdetails, "bnkstrLabel", "bnkstrfavouringname", "bnkstrBankBranchName", "bnkstraccounttype", "bnkstrmicrnumber", "bnkstrnostro")
         ClientMasterLayout.Fields(loUsrLDDetails.grVwdpdetails, "nomstractype", "nomstrintestatesha", "nomstrNomiPercentage", "nomstrdematacid")
         ClientMasterLayout.Fields(loUsrKRADetails.grvwkradirector, "strpantype3", "strorgtype3")
+        ' The multi-firm grid shows the firm and client code of its rows (sp_clientmastergrids): its designer's columns
+        ' lost their fields, and a view with columns makes none of its own.
+        loUsrMultiFirm.grVwMultifirmDetails.Columns.AddVisible("LD_FIRMNAME")
+        loUsrMultiFirm.grVwMultifirmDetails.Columns.AddVisible("CTXTMFBROKERCODE")
         tabpageNORBENODetails.PageVisible = False
         tabpageVELNEDEXDetails.PageVisible = False
         tabpageUTIDetails.PageVisible = False

@@ -273,6 +273,22 @@ Public Class ClientMasterTests
         End Try
     End Sub
 
+    ''' <summary>After New (Ctrl+N) the multi-firm tab's grid shows its columns, the firm and the client code.</summary>
+    <Fact>
+    Public Sub NewClientsMultiFirmGridShowsItsColumns()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Try
+            Press(screen, Keys.Control Or Keys.N)
+            Dim firms = Grid(screen, "loUsrMultiFirm", "grVwMultifirmDetails")
+            Assert.Equal({"LD_FIRMNAME", "CTXTMFBROKERCODE"}, firms.VisibleColumns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Select(Function(c) c.FieldName))
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
     ''' <summary>A new client's bank accounts and DP account on the L&amp;D tab (Ctrl+N, Ctrl+S) are kept under its firm in
     ''' the client tables the reports read, and found again with the client (Ctrl+E).</summary>
     <Fact>
