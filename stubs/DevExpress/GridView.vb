@@ -17,6 +17,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _focused As Integer = GridControlRows.InvalidRowHandle
         Private _focusedColumn As GridColumn
         Private _syncing As Boolean
+        Private _edited As DataGridViewCell, _editedValue As Object
         Private _filter As String = ""
         Private ReadOnly _selected As New List(Of Integer)
         Private ReadOnly _unbound As New Dictionary(Of Object, Dictionary(Of String, Object))
@@ -94,6 +95,12 @@ Namespace DevExpress.XtraGrid.Views.Base
                                                  If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
                                                  ' A check cell shows a tick; the field holds the editor's value.
                                                  Dim cell = Dgv(e.ColumnIndex, e.RowIndex)
+                                                 ' Mono's grid posts its editor again as the focus moves (a handler that moves it
+                                                 ' posts it from within the post); an editor posted with no change raises nothing.
+                                                 If cell Is _edited Then
+                                                     If Object.Equals(cell.Value, _editedValue) OrElse Convert.ToString(cell.Value) = Convert.ToString(_editedValue) Then Return
+                                                     _editedValue = cell.Value
+                                                 End If
                                                  OnCellValueChanged(e.RowIndex, ColumnOf(e.ColumnIndex), If(TypeOf cell Is GridCheckCell, GetRowCellValue(e.RowIndex, ColumnOf(e.ColumnIndex)), cell.Value))
                                              End Sub
             AddHandler Dgv.CellBeginEdit, Sub(s, e)
@@ -101,7 +108,10 @@ Namespace DevExpress.XtraGrid.Views.Base
                                               Dim c As New CancelEventArgs
                                               RaiseEvent ShowingEditor(Me, c)
                                               e.Cancel = c.Cancel
-                                              If Not c.Cancel Then RaiseEvent ShownEditor(Me, EventArgs.Empty)
+                                              If c.Cancel Then Return
+                                              _edited = Dgv(e.ColumnIndex, e.RowIndex)
+                                              _editedValue = _edited.Value
+                                              RaiseEvent ShownEditor(Me, EventArgs.Empty)
                                           End Sub
             AddHandler Dgv.CellEndEdit, Sub() RaiseEvent HiddenEditor(Me, EventArgs.Empty)
             AddHandler Dgv.CellValidating, AddressOf DgvCellValidating

@@ -103,7 +103,7 @@ Public Class InwardTests
                         CType(Member(screen, "cmdrefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()
                         Dim clients = CType(Member(screen, "grvwcourierDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
                         For i = 0 To clients.RowCount - 1
-                            clients.SetRowCellValue(i, "Add", 1)
+                            OtherMastersTests.OnCell(clients, i, "Add", Nothing, Keys.Space)
                         Next
                         CType(Member(screen, "cmdAccept"), DevExpress.XtraEditors.SimpleButton).PerformClick()
                         Toolbar(screen, "Save")
