@@ -116,7 +116,27 @@ Partial Public Class FrmClientMaster_New
         For Each loGrid In KeptGrids()
             ClientMasterLayout.Fields(CType(loGrid.Grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView), loGrid.Columns.Split(","c))
         Next
+        ' A user adds the rows that the save keeps through each grid's new-item row, typing into a column for each field
+        ' of its rows (the views' columns were set up by the designer, which is lost).
+        For Each loGrid In KeptGrids().Select(Function(g) g.Grid).Concat({loUsrLDDetails.grconldsegmentinformation, loUsrLDDetails.grconldjobbingbrokerage,
+                loUsrLDDetails.grconlddeliverybrokerage, loUsrLDDetails.grconldturnoverbrokerage, loUsrLDDetails.grconldextrabrokerage,
+                loUsrLDDetails.grconldcarryforwardbrokerage, loUsrMultiFirm.grConMultifirmDetails, loUsrLDDetails.grConldbankdetails, loUsrLDDetails.grConDpDetails,
+                loUsrLDDetails.grconexchangerelatedsettings, loUsrLDDetails.grConldexchbase, loUsrLDDetails.grconldcommoditydet})
+            CType(loGrid.MainView, DevExpress.XtraGrid.Views.Grid.GridView).OptionsView.NewItemRowPosition = DevExpress.XtraGrid.Views.Grid.NewItemRowPosition.Bottom
+            AddHandler loGrid.DataSourceChanged, Sub(s, a) ShowFieldColumns(CType(s, DevExpress.XtraGrid.GridControl))
+        Next
         AddHandler loUsrLDDetails.grconldsegmentinformation.DataSourceChanged, Sub() If ctxtClientCode.Text.Trim() = "" Then ShowTabGrids(Nothing)
+    End Sub
+
+    ''' <summary>Shows a column for each field of the grid's rows.</summary>
+    Private Shared Sub ShowFieldColumns(loGrid As DevExpress.XtraGrid.GridControl)
+        Dim loView = CType(loGrid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+        Dim loRows = TryCast(loGrid.DataSource, DataView)
+        If loRows Is Nothing Then Exit Sub
+        For Each loField As DataColumn In loRows.Table.Columns
+            Dim loColumn = If(loView.Columns.ColumnByFieldName(loField.ColumnName), loView.Columns.AddField(loField.ColumnName))
+            loColumn.Visible = True
+        Next
     End Sub
 
     ''' <summary>Shows the fields kept on each tab for the client found.</summary>

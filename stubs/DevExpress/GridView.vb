@@ -18,6 +18,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _focusedColumn As GridColumn
         Private _syncing As Boolean
         Private _edited As DataGridViewCell, _editedValue As Object
+        Private _newItemRow As Label, _addedRow As Object
         Private _filter As String = ""
         Private ReadOnly _selected As New List(Of Integer)
         Private ReadOnly _unbound As New Dictionary(Of Object, Dictionary(Of String, Object))
@@ -58,6 +59,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Columns.View = Me
             SortInfo.View = Me
             OptionsBehavior.View = Me
+            OptionsView.View = Me
         End Sub
 
         ''' <summary>The rows as the grid shows them.</summary>
@@ -87,7 +89,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If Dgv IsNot Nothing Then Return
             Dgv = New ViewDataGrid With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .AllowUserToAddRows = False,
                 .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .BackgroundColor = SystemColors.Window,
-                .KeyHandler = AddressOf RaiseKeyDown}
+                .KeyHandler = AddressOf RaiseKeyDown, .NewItemHandler = AddressOf AddNewItemRow}
             grid.Controls.Add(Dgv)
             AddHandler Dgv.CurrentCellChanged, AddressOf DgvCurrentCellChanged
             AddHandler Dgv.CellFormatting, AddressOf DgvCellFormatting
@@ -101,6 +103,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                                                      If Object.Equals(cell.Value, _editedValue) OrElse Convert.ToString(cell.Value) = Convert.ToString(_editedValue) Then Return
                                                      _editedValue = cell.Value
                                                  End If
+                                                 If _addedRow IsNot Nothing AndAlso RowKey(GetRow(e.RowIndex)) Is _addedRow Then _addedRow = Nothing
                                                  OnCellValueChanged(e.RowIndex, ColumnOf(e.ColumnIndex), If(TypeOf cell Is GridCheckCell, GetRowCellValue(e.RowIndex, ColumnOf(e.ColumnIndex)), cell.Value))
                                              End Sub
             AddHandler Dgv.CellBeginEdit, Sub(s, e)
@@ -138,6 +141,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler Dgv.MouseLeave, Sub(s, e) RaiseMouseLeave(e)
             AddHandler Dgv.GotFocus, Sub(s, e) RaiseGotFocus(e)
             AddHandler Dgv.LostFocus, Sub(s, e) RaiseLostFocus(e)
+            AddHandler Dgv.Leave, Sub() DropUntouchedRow()
             AddHandler Dgv.CellMouseClick, Sub(s, e)
                                                OnCellMouseClick(e)
                                                ' A click on an editable cell opens its editor (a check cell ticks itself).
@@ -150,6 +154,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Overrides Sub Detach()
             If Dgv Is Nothing Then Return
+            If _newItemRow IsNot Nothing Then _newItemRow.Parent?.Controls.Remove(_newItemRow) : _newItemRow = Nothing
             Dgv.Parent?.Controls.Remove(Dgv)
             Dgv.Dispose()
             Dgv = Nothing
@@ -169,6 +174,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 BuildGridColumns()
             End If
             Dim prev = _focused
+            _addedRow = Nothing
             _focused = If(rows IsNot Nothing AndAlso rows.Count > 0, 0, GridControlRows.InvalidRowHandle)
             _selected.Clear()
             If _focused >= 0 Then _selected.Add(_focused)
@@ -242,6 +248,46 @@ Namespace DevExpress.XtraGrid.Views.Base
             For Each col As DataGridViewColumn In Dgv.Columns
                 col.ReadOnly = Not CanEdit(TryCast(col.Tag, GridColumn))
             Next
+            ShowNewItemRow(editable)
+        End Sub
+
+        ''' <summary>The new-item row that OptionsView.NewItemRowPosition asks for while the view takes new rows: a line
+        ''' above or below its rows. A click on it, or Down on the last row, adds a row (InitNewRow) and focuses it; as the
+        ''' library adds the new-item row's row only once a cell of it is edited, the row added goes again when it is left
+        ''' before a user posts a cell of it.</summary>
+        Private Sub ShowNewItemRow(editable As Boolean)
+            Dim shown = editable AndAlso OptionsView.NewItemRowPosition <> NewItemRowPosition.None AndAlso OptionsBehavior.AllowAddRows <> DefaultBoolean.False
+            If _newItemRow Is Nothing Then
+                If Not shown OrElse Dgv.Parent Is Nothing Then Return
+                _newItemRow = New Label With {.Text = "Click here to add a new row", .Height = Dgv.RowTemplate.Height + 2, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle,
+                    .BackColor = SystemColors.Window, .ForeColor = SystemColors.GrayText, .TextAlign = ContentAlignment.MiddleLeft}
+                AddHandler _newItemRow.Click, Sub() AddNewItemRow()
+                Dgv.Parent.Controls.Add(_newItemRow)
+            End If
+            _newItemRow.Dock = If(OptionsView.NewItemRowPosition = NewItemRowPosition.Top, DockStyle.Top, DockStyle.Bottom)
+            _newItemRow.Visible = shown
+        End Sub
+
+        ''' <summary>Adds the new-item row's row and puts the focus on it (on the one added before while no cell of it is posted).</summary>
+        Private Function AddNewItemRow() As Boolean
+            If _newItemRow Is Nothing OrElse Not _newItemRow.Visible OrElse Rows() Is Nothing OrElse Not PostEditor() Then Return False
+            If _addedRow Is Nothing Then
+                AddNewRow()
+                _addedRow = RowKey(GetRow(RowCount - 1))
+            End If
+            FocusedRowHandle = RowCount - 1
+            SyncFocusToGrid()
+            Dgv.Focus()
+            Return True
+        End Function
+
+        Private Sub DropUntouchedRow()
+            If _addedRow Is Nothing Then Return
+            Dim added = _addedRow
+            _addedRow = Nothing
+            For h = RowCount - 1 To 0 Step -1
+                If RowKey(GetRow(h)) Is added Then DeleteRow(h) : Exit For
+            Next
         End Sub
 
         Private Function ColumnOf(index As Integer) As GridColumn
@@ -310,6 +356,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim prev = _focused
                 _focused = row
                 RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, row))
+                If _addedRow IsNot Nothing AndAlso RowKey(GetRow(row)) IsNot _addedRow Then DropUntouchedRow()
             End If
             Dim col = ColumnOf(Dgv.CurrentCell.ColumnIndex)
             If col IsNot FocusedColumn Then
@@ -825,6 +872,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
         CheckBoxRowSelect
     End Enum
 
+    ''' <summary>Where a view shows its new-item row (OptionsView.NewItemRowPosition); None shows none.</summary>
+    Public Enum NewItemRowPosition
+        None
+        Top
+        Bottom
+    End Enum
+
     Public Enum GridEditingMode
         [Default]
         Inplace
@@ -1264,6 +1318,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Friend Class ViewDataGrid
         Inherits DataGridView
         Friend KeyHandler As Action(Of KeyEventArgs)
+        Friend NewItemHandler As Func(Of Boolean)
 
         ''' <summary>Tab and Escape pressed on the grid come here, not to KeyDown.</summary>
         Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
@@ -1288,6 +1343,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Focus()
                 Return done
             End If
+            ' Down on the last row goes on to the new-item row where the view shows one.
+            If e.KeyData = Keys.Down AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = RowCount - 1 AndAlso NewItemHandler IsNot Nothing AndAlso NewItemHandler() Then Return True
             If e.KeyData <> Keys.Enter Then Return MyBase.ProcessDataGridViewKey(e)
             If editing Then
                 If IsCurrentCellInEditMode Then EndEdit()

@@ -223,7 +223,19 @@ Namespace DevExpress.XtraGrid.Views.Base
     End Class
 
     Public Class OptionsView
+        Private _newItemRowPosition As NewItemRowPosition
+        Friend View As ColumnView
         Public Property AnimationType As Base.GridAnimationType
+        ''' <summary>Where the view shows its new-item row, which takes a new row (None: no such row).</summary>
+        Public Property NewItemRowPosition As NewItemRowPosition
+            Get
+                Return _newItemRowPosition
+            End Get
+            Set(value As NewItemRowPosition)
+                _newItemRowPosition = value
+                View?.ApplyEditOptions()
+            End Set
+        End Property
         Public Property ShowGroupPanel As Boolean = True
         Public Property ShowIndicator As Boolean = True
         Public Property ShowFooter As Boolean

@@ -139,16 +139,17 @@ Public Class ClientMasterTests
         Return Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(Member(Of Control)(screen, tab), name)
     End Function
 
-    ''' <summary>Enters a row on a tab's grid as the user does: the tab, its new row, then its cells (field, value, ...).</summary>
+    ''' <summary>Enters a row on a tab's grid as the user does: the tab, a click on the grid's new-item row, then its cells
+    ''' typed (field, value, ...).</summary>
     Private Shared Sub AddRow(screen As Form, tab As String, view As String, ParamArray cells As String())
         Member(Of DevExpress.XtraTab.XtraTabControl)(screen, "TabControl").SelectedTabPage = CType(Member(Of Control)(screen, tab).Parent, DevExpress.XtraTab.XtraTabPage)
         Dim rows = Grid(screen, tab, view)
         Assert.True(rows.OptionsBehavior.Editable)
-        rows.AddNewRow()
+        Dim newItemRow = rows.GridControl.Controls.OfType(Of Label)().Single()
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(newItemRow, {EventArgs.Empty})
         For i = 0 To cells.Length - 1 Step 2
-            rows.SetRowCellValue(rows.FocusedRowHandle, cells(i), cells(i + 1))
+            OtherMastersTests.OnCell(rows, rows.FocusedRowHandle, cells(i), cells(i + 1), Keys.Tab)
         Next
-        rows.UpdateCurrentRow()
     End Sub
 
     ''' <summary>The rows of a tab's grid, their cells of these fields split by "/".</summary>
