@@ -14,9 +14,10 @@ Public Class GlobalModificationTests
         Return Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, column))).ToList()
     End Function
 
+    ''' <summary>Ticks the Select cell of the client listed with this code as the user does, with Space on the cell.</summary>
     Private Shared Sub Tick(screen As Form, column As String, code As String)
         Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect")
-        grid.SetRowCellValue(grid.LocateByValue(column, code), "Select", 1)
+        OtherMastersTests.OnCell(grid, grid.LocateByValue(column, code), "Select", Nothing, Keys.Space)
     End Sub
 
     <Fact>
