@@ -663,7 +663,7 @@ Public Class CCMConnection
 
                         'Define Parameter associated to the command object of the store procedure
                         'p_Parameter(i) = "parameter name | datatype | variable type | value"                           
-                        Dim lvParameter() As String = Split(p_Parameter(i).ToString, "|")
+                        Dim lvParameter() As String = Split(p_Parameter(i).ToString, "|", 4)
 
                         ' Debug.Print is compiled out of Release builds, so this indexing of field
                         ' 3 throws only in Debug builds. Every entry should still carry four
@@ -980,7 +980,7 @@ Public Class CCMConnection
 
                         'Define Parameter associated to the command object of the store procedure
                         'p_Parameter(i) = "parameter name | datatype | variable type | value"                           
-                        Dim lvParameter() As String = Split(p_Parameter(i).ToString, "|")
+                        Dim lvParameter() As String = Split(p_Parameter(i).ToString, "|", 4)
 
                         Debug.Print(lvParameter(0) & "|" & lvParameter(1) & "|" & lvParameter(2) & "|" & lvParameter(3))
 
@@ -1195,7 +1195,7 @@ Public Class CCMConnection
 
                         'Define Parameter associated to the command object of the store procedure
                         'p_Parameter(i) = "parameter name | datatype | variable type | value"                           
-                        Dim lvParameter() As String = Split(p_Parameter.Item(i).ToString, "|")
+                        Dim lvParameter() As String = Split(p_Parameter.Item(i).ToString, "|", 4)
                         Debug.Print(lvParameter(0) & "|" & lvParameter(1) & "|" & lvParameter(2) & "|" & lvParameter(3))
 
                         Logger.WriteLog(LogCategory.DALcall, "Index of par at: " & i)

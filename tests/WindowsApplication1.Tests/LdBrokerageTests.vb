@@ -270,12 +270,15 @@ Public Class LdBrokerageTests
                                          name.Text = "CARRY ONE"
                                          Field(Of DevExpress.XtraEditors.TextEdit)(screen, "dtxtMinBrok").Text = "5"
                                          Dim slabs = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCarrybrokslab")
-                                         OtherMastersTests.OnCell(slabs, 0, "NENDRS", "99999", Keys.Tab)
-                                         OtherMastersTests.OnCell(slabs, 0, "NBROKRATE", "0.5", Keys.Tab)
+                                         OtherMastersTests.OnCell(slabs, 0, "NENDRS", "5000", Keys.Tab)
+                                         OtherMastersTests.OnCell(slabs, 0, "NBROKRATE", "0.05", Keys.Enter)
+                                         OtherMastersTests.OnCell(slabs, 1, "NENDRS", "99999", Keys.Tab)
+                                         OtherMastersTests.OnCell(slabs, 1, "NBROKRATE", "0.5", Keys.Tab)
                                          Click(manager, "Save")
                                      End Sub)
             Assert.Contains("Record Saved Successfully", shown)
-            Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblcarryfwdbrokdetail WHERE cbrokcode = 'CF1' AND nendrs = 99999"))
+            Dim slabsKept = OtherMastersTests.Rows("SELECT nstartrs || '-' || nendrs FROM zensatro.tblcarryfwdbrokdetail WHERE cbrokcode = 'CF1' ORDER BY cfirmnumber, nstartrs")
+            Assert.Equal({"1-5000", "5001-99999", "1-5000", "5001-99999"}, slabsKept.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
             Assert.Equal("CARRY ONE", name.Text)
 
             shown = AnsweringYes(Sub()
