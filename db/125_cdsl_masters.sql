@@ -151,23 +151,24 @@ BEGIN
 END $$;
 
 -- Rejection master (frmCDSLRejectionMaster): a rejection code with its reason, CDSL's in tblrejectionmast, NSDL's in
--- tblrejreason (the firm number it passes is fixed; the codes are the depository's own).
+-- tblrejreason (the firm number it passes is fixed; the codes are the depository's own). The screen shows the answer
+-- after its two-character result (99 done, 98 refused).
 CREATE PROCEDURE zensatro.sp_cdslrejectmaster(OUT oresult varchar, IN imuact varchar, IN infirmnumber numeric, IN icrejectioncode varchar,
   IN icrejectionreason varchar)
 LANGUAGE plpgsql AS $$
 BEGIN
   IF imuact = 'I' THEN
     IF EXISTS (SELECT 1 FROM dpcdsl.tblrejectionmast WHERE nrejectioncode::text = icrejectioncode) THEN
-      oresult := 'ORA-20001: Rejection Code ' || icrejectioncode || ' already exists.'; RETURN;
+      oresult := '98Rejection Code ' || icrejectioncode || ' already exists.'; RETURN;
     END IF;
     INSERT INTO dpcdsl.tblrejectionmast (nrejectioncode, crejectiondesc) VALUES (icrejectioncode::numeric, icrejectionreason);
-    oresult := '99~Record Saved Successfully';
+    oresult := '99Record Saved Successfully';
   ELSIF imuact = 'U' THEN
     UPDATE dpcdsl.tblrejectionmast SET crejectiondesc = icrejectionreason WHERE nrejectioncode::text = icrejectioncode;
-    oresult := '99~Record Updated Successfully';
+    oresult := '99Record Updated Successfully';
   ELSIF imuact = 'D' THEN
     DELETE FROM dpcdsl.tblrejectionmast WHERE nrejectioncode::text = icrejectioncode;
-    oresult := '99~Record Deleted Successfully';
+    oresult := '99Record Deleted Successfully';
   END IF;
 END $$;
 CREATE PROCEDURE zensatro.sp_nsdlrejectmaster(OUT oresult varchar, IN imuact varchar, IN infirmnumber numeric, IN icrejectioncode varchar,
@@ -176,16 +177,16 @@ LANGUAGE plpgsql AS $$
 BEGIN
   IF imuact = 'I' THEN
     IF EXISTS (SELECT 1 FROM dpnsdl.tblrejreason WHERE crejectioncode = icrejectioncode) THEN
-      oresult := 'ORA-20001: Rejection Code ' || icrejectioncode || ' already exists.'; RETURN;
+      oresult := '98Rejection Code ' || icrejectioncode || ' already exists.'; RETURN;
     END IF;
     INSERT INTO dpnsdl.tblrejreason (crejectioncode, crejectionreason) VALUES (icrejectioncode, icrejectionreason);
-    oresult := '99~Record Saved Successfully';
+    oresult := '99Record Saved Successfully';
   ELSIF imuact = 'U' THEN
     UPDATE dpnsdl.tblrejreason SET crejectionreason = icrejectionreason WHERE crejectioncode = icrejectioncode;
-    oresult := '99~Record Updated Successfully';
+    oresult := '99Record Updated Successfully';
   ELSIF imuact = 'D' THEN
     DELETE FROM dpnsdl.tblrejreason WHERE crejectioncode = icrejectioncode;
-    oresult := '99~Record Deleted Successfully';
+    oresult := '99Record Deleted Successfully';
   END IF;
 END $$;
 

@@ -89,7 +89,7 @@ Public Class ClsCDSLRejectionMaster_Helper
             .pcBrowQuery = lcQuery
             ' Two comma-separated widths match the two selected columns, so keep them in step if
             ' the query changes.
-            .Width = "150,500"
+            .pcColWidth = "150,500"
             .mbmultivalue = True 'TO DISPLAY MULTIPLE RECORDS 
             .ShowDialog(moform)
         End With

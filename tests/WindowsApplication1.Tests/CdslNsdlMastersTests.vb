@@ -214,7 +214,7 @@ Partial Public Class CdslNsdlMastersTests
             Press(screen, "Add")
             OtherMastersTests.Type(screen, "cTxtRejectionCode", "71")
             OtherMastersTests.Type(screen, "MeReason", "Signature mismatch")
-            Press(screen, "Save")
+            Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
             Assert.Equal(1L, Count("select count(*) from " & table & " where " & code & " = '71' and " & reason & " = 'Signature mismatch'"))
 
             OtherMastersTests.Type(screen, "MeReason", "")
@@ -222,7 +222,7 @@ Partial Public Class CdslNsdlMastersTests
             Assert.Equal("Signature mismatch", OtherMastersTests.Member(screen, "MeReason").Text)
             Press(screen, "Edit")
             OtherMastersTests.Type(screen, "MeReason", "Signature differs")
-            Press(screen, "Save")
+            Assert.Contains("Record Updated Successfully", Press(screen, "Save"))
             Assert.Equal(1L, Count("select count(*) from " & table & " where " & code & " = '71' and " & reason & " = 'Signature differs'"))
             Press(screen, "Delete")
             Assert.Equal(0L, Count("select count(*) from " & table & " where " & code & " = '71'"))
