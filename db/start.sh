@@ -31,6 +31,9 @@ fi
 
 # utl_file_dir of v$parameter (020_dictionary.sql): where the database's file exports go.
 mkdir -p /tmp/ccm/utl_file && chmod 1777 /tmp/ccm /tmp/ccm/utl_file
+# The depositories' output directories (dba_directories CDSLOUTPUT, NSDLOUTPUT), where the screens write the files
+# that their procedures read.
+mkdir -p -m 1777 /tmp/ccm/utl_file/cdsloutput /tmp/ccm/utl_file/nsdloutput
 # The FTP server of the company parameters (user ccm, ftpd.passwd) keeps what it is sent in that folder.
 # Its transfer log (which the tests read) is there before the first transfer.
 $SUDO mkdir -p -m 755 /tmp/ccm/ftpd && $SUDO touch /tmp/ccm/ftpd/xferlog
