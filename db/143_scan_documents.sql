@@ -33,10 +33,12 @@ ALTER TABLE zensatro.tblcmcldocimages ADD COLUMN IF NOT EXISTS cclientcode varch
 CREATE TABLE IF NOT EXISTS zensatro.tblckycdocument (cdocid varchar(10), cdocdesc varchar(100), ckracategory varchar(1));
 INSERT INTO zensatro.tblckycdocument VALUES ('1', 'PAN CARD', 'B'), ('2', 'ADDRESS PROOF', 'I');
 
--- The signatures, one image a client for each of L&D, CDSL and NSDL.
-CREATE TABLE IF NOT EXISTS zensatro.tblldclsignature (ncommonclientnumber numeric, pscannedimage bytea);
-CREATE TABLE IF NOT EXISTS zensatro.tblcdslclsignature (ncommonclientnumber numeric, ndpid numeric, pscannedimage bytea);
-CREATE TABLE IF NOT EXISTS zensatro.tblnsdlclsignature (ncommonclientnumber numeric, pscannedimage bytea);
+-- The signatures, one image a client for each of L&D, CDSL and NSDL, with the flag of one imported rather than scanned
+-- (the verify, unverify and retransmit screens show a client's signature that is scanned or imported).
+CREATE TABLE IF NOT EXISTS zensatro.tblldclsignature (ncommonclientnumber numeric, pscannedimage bytea, csignatureimported varchar(1));
+CREATE TABLE IF NOT EXISTS zensatro.tblcdslclsignature (ncommonclientnumber numeric, ndpid numeric, pscannedimage bytea,
+    csignatureimported varchar(1));
+CREATE TABLE IF NOT EXISTS zensatro.tblnsdlclsignature (ncommonclientnumber numeric, pscannedimage bytea, csignimported varchar(1));
 -- The NSDL signatories of a client (its holders and authorised signatories), as the NSDL scan sends them.
 CREATE TABLE IF NOT EXISTS zensatro.tblnsdlauthsigndet (ncommonclientnumber numeric, csigncategory varchar(30),
     nreferenceno numeric, csignatoryname varchar(100), creference varchar(100), csignatoryid varchar(30));
