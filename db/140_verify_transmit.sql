@@ -19,8 +19,9 @@ CREATE TABLE IF NOT EXISTS dpcdsl.tblcustomercategorylookup (ncustomercategoryco
 CREATE TABLE IF NOT EXISTS zensatro.tblfranking (ncommonclientnumber numeric, dreceiveddate date);
 
 -- Client Verify: each line of the screen's file (client code, name, verify 1/0, status, reject 1/0, reason,
--- reason code, verify date, common client number, maker) verifies (V) a client entered (A), or one modified after
--- its transmission (T, form status U); a rejected one keeps its status with the reason code.
+-- reason code, verify date, common client number, maker) verifies (V) a client entered (A), with the form status V
+-- that Client Transmit lists, or one modified after its transmission (T, form status U, which Client Re-Transmit
+-- lists); a rejected one keeps its status with the reason code.
 CREATE PROCEDURE zensatro.sp_clientverify(OUT oresult varchar, icuact varchar, icverifier varchar,
     icfilename varchar, icfiledir varchar)
 LANGUAGE plpgsql SECURITY DEFINER AS $$
@@ -28,7 +29,8 @@ DECLARE r text[]; v integer := 0; j integer := 0;
 BEGIN
   FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
     IF btrim(r[3]) = '1' THEN
-      UPDATE zensatro.tblclmast SET cclientstatus = 'V', cchecker = upper(icverifier), dverifydate = localtimestamp
+      UPDATE zensatro.tblclmast SET cclientstatus = 'V', cchecker = upper(icverifier), dverifydate = localtimestamp,
+          cformstatus = CASE WHEN cclientstatus = 'A' THEN 'V' ELSE cformstatus END
       WHERE ncommonclientnumber = btrim(r[9])::numeric AND (cclientstatus = 'A' OR (cclientstatus = 'T' AND cformstatus = 'U'));
       v := v + 1;
     ELSIF btrim(r[5]) = '1' THEN

@@ -71,8 +71,9 @@ Public Class VerifyTransmitTests
     End Function
 
     ''' <summary>
-    ''' Client Verify lists the L&amp;D clients entered through the client master; the one ticked is verified: its file
-    ''' goes by FTP to the import folder and SP_CLIENTVERIFY marks it V, so Refresh no longer lists it.
+    ''' Client Verify lists the L&amp;D clients entered through the client master; a click on one shows its signature; the
+    ''' one ticked is verified: its file goes by FTP to the import folder and SP_CLIENTVERIFY marks it V, so Refresh no
+    ''' longer lists it and Client Transmit does.
     ''' </summary>
     <Fact>
     Public Sub ClientVerifyVerifiesTheTickedClient()
@@ -87,6 +88,10 @@ Public Class VerifyTransmitTests
                 Assert.True(listed.Count = 0, String.Join(" ||| ", listed.Select(Function(m) m.Substring(0, Math.Min(m.Length, 300)))))
                 Dim none = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
                 Assert.Equal({"No Records found to save"}, none)
+                Dim rows = Field(Of Control)(screen, "grConVerifyClient").Controls.OfType(Of DataGridView)().Single()
+                rows.CurrentCell = rows.Rows(row).Cells(1)
+                Dim click As New DataGridViewCellMouseEventArgs(1, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+                Assert.Empty(OtherMastersTests.Doing(Sub() GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(rows, {click})))
                 grid.SetRowCellValue(row, "NVERIFY", 1D)
                 Dim saved = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
                 Assert.Contains("clientverify.csv", ftp.Received)
@@ -95,6 +100,13 @@ Public Class VerifyTransmitTests
                 Assert.True(grid.LocateByValue("CCLIENTCODE", "VT14001") < 0)
             Finally
                 Leave(opened)
+            End Try
+            opened = OtherMastersTests.Opened("Transmit", "frmClientTransmit")
+            Try
+                Refreshed(opened.Screen, 1)
+                Assert.True(Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(opened.Screen, "grVwTransmit").LocateByValue("CCLIENTCODE", "VT14001") >= 0)
+            Finally
+                OtherMastersTests.Leave(opened)
             End Try
         End Using
     End Sub
