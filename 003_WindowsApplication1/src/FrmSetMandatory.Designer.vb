@@ -235,7 +235,7 @@ Partial Class FrmSetMandatory
         Me.CLDCAPTION.AppearanceHeader.Options.UseTextOptions = True
         Me.CLDCAPTION.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.CLDCAPTION.Caption = "CAPTION"
-        Me.CLDCAPTION.FieldName = "BKUPDTEXT"
+        Me.CLDCAPTION.FieldName = "CCONTROLCAPTION"
         Me.CLDCAPTION.Name = "CLDCAPTION"
         Me.CLDCAPTION.Visible = True
         Me.CLDCAPTION.VisibleIndex = 0
@@ -253,7 +253,7 @@ Partial Class FrmSetMandatory
         Me.NLDMANDATORY.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.NLDMANDATORY.Caption = "M A N D A T O R Y"
         Me.NLDMANDATORY.ColumnEdit = Me.RepositoryItemCheckEdit1
-        Me.NLDMANDATORY.FieldName = "MANDATORY"
+        Me.NLDMANDATORY.FieldName = "NMANDATORY"
         Me.NLDMANDATORY.Name = "NLDMANDATORY"
         Me.NLDMANDATORY.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.True
         Me.NLDMANDATORY.OptionsFilter.AllowFilter = False
@@ -329,7 +329,7 @@ Partial Class FrmSetMandatory
         Me.CCDSLCAPTION.AppearanceHeader.Options.UseTextOptions = True
         Me.CCDSLCAPTION.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.CCDSLCAPTION.Caption = "CAPTION"
-        Me.CCDSLCAPTION.FieldName = "BKUPDTEXT"
+        Me.CCDSLCAPTION.FieldName = "CCONTROLCAPTION"
         Me.CCDSLCAPTION.Name = "CCDSLCAPTION"
         Me.CCDSLCAPTION.Visible = True
         Me.CCDSLCAPTION.VisibleIndex = 0
@@ -347,7 +347,7 @@ Partial Class FrmSetMandatory
         Me.NCDSLMANDATORY.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.NCDSLMANDATORY.Caption = "M A N D A T O R Y"
         Me.NCDSLMANDATORY.ColumnEdit = Me.RepositoryItemCheckEdit2
-        Me.NCDSLMANDATORY.FieldName = "MANDATORY"
+        Me.NCDSLMANDATORY.FieldName = "NMANDATORY"
         Me.NCDSLMANDATORY.Name = "NCDSLMANDATORY"
         Me.NCDSLMANDATORY.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.True
         Me.NCDSLMANDATORY.OptionsFilter.AllowFilter = False
@@ -425,7 +425,7 @@ Partial Class FrmSetMandatory
         Me.CNSDLCAPTION.AppearanceHeader.Options.UseTextOptions = True
         Me.CNSDLCAPTION.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.CNSDLCAPTION.Caption = "CAPTION"
-        Me.CNSDLCAPTION.FieldName = "BKUPDTEXT"
+        Me.CNSDLCAPTION.FieldName = "CCONTROLCAPTION"
         Me.CNSDLCAPTION.Name = "CNSDLCAPTION"
         Me.CNSDLCAPTION.Visible = True
         Me.CNSDLCAPTION.VisibleIndex = 0
@@ -443,7 +443,7 @@ Partial Class FrmSetMandatory
         Me.NNSDLMANDATORY.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.NNSDLMANDATORY.Caption = "M A N D A T O R Y"
         Me.NNSDLMANDATORY.ColumnEdit = Me.RepositoryItemCheckEdit3
-        Me.NNSDLMANDATORY.FieldName = "MANDATORY"
+        Me.NNSDLMANDATORY.FieldName = "NMANDATORY"
         Me.NNSDLMANDATORY.Name = "NNSDLMANDATORY"
         Me.NNSDLMANDATORY.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.True
         Me.NNSDLMANDATORY.OptionsFilter.AllowFilter = False

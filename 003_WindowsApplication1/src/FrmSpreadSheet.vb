@@ -433,9 +433,10 @@ Partial Friend Class FrmSpreadSheet
         LoSPrdSht = Nothing
         Try
             LoSPrdSht = New DataSet()
-            ' Each grid's DataSource must be a DataTable for this cast.
+            ' A grid shows a DataTable or, as Set and Reset Mandatory Fields bind theirs, a DataView: its rows in a table
+            ' of their own.
             Dim dt = From grdv In poGrv
-                     Select DirectCast(grdv.DataSource, DataTable)
+                     Select If(TypeOf grdv.DataSource Is DataView, DirectCast(grdv.DataSource, DataView).ToTable(), DirectCast(grdv.DataSource, DataTable))
             ' A DataTable can belong to only one DataSet, so none of these tables may already be
             ' in another one.
             LoSPrdSht.Tables.AddRange(dt.ToArray)

@@ -248,7 +248,7 @@ Partial Class frmReset
         Me.CLDCAPTION.AppearanceHeader.Options.UseTextOptions = True
         Me.CLDCAPTION.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.CLDCAPTION.Caption = "Particulars"
-        Me.CLDCAPTION.FieldName = "CAPTION"
+        Me.CLDCAPTION.FieldName = "CCONTROLCAPTION"
         Me.CLDCAPTION.Name = "CLDCAPTION"
         Me.CLDCAPTION.Visible = True
         Me.CLDCAPTION.VisibleIndex = 0
@@ -277,9 +277,9 @@ Partial Class frmReset
         Me.RepositoryItemCheckEdit1.AutoHeight = False
         Me.RepositoryItemCheckEdit1.Caption = "Check"
         Me.RepositoryItemCheckEdit1.Name = "RepositoryItemCheckEdit1"
-        Me.RepositoryItemCheckEdit1.ValueChecked = "1"
+        Me.RepositoryItemCheckEdit1.ValueChecked = "Y"
         Me.RepositoryItemCheckEdit1.ValueGrayed = "0"
-        Me.RepositoryItemCheckEdit1.ValueUnchecked = "0"
+        Me.RepositoryItemCheckEdit1.ValueUnchecked = "N"
         '
         'XtraTabPage2
         '
@@ -340,7 +340,7 @@ Partial Class frmReset
         Me.CCDSLCAPTION.AppearanceHeader.Options.UseTextOptions = True
         Me.CCDSLCAPTION.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.CCDSLCAPTION.Caption = "Particulars"
-        Me.CCDSLCAPTION.FieldName = "CAPTION"
+        Me.CCDSLCAPTION.FieldName = "CCONTROLCAPTION"
         Me.CCDSLCAPTION.Name = "CCDSLCAPTION"
         Me.CCDSLCAPTION.Visible = True
         Me.CCDSLCAPTION.VisibleIndex = 0
@@ -369,9 +369,9 @@ Partial Class frmReset
         Me.RepositoryItemCheckEdit2.AutoHeight = False
         Me.RepositoryItemCheckEdit2.Caption = "Check"
         Me.RepositoryItemCheckEdit2.Name = "RepositoryItemCheckEdit2"
-        Me.RepositoryItemCheckEdit2.ValueChecked = "1"
+        Me.RepositoryItemCheckEdit2.ValueChecked = "Y"
         Me.RepositoryItemCheckEdit2.ValueGrayed = "0"
-        Me.RepositoryItemCheckEdit2.ValueUnchecked = "0"
+        Me.RepositoryItemCheckEdit2.ValueUnchecked = "N"
         '
         'XtraTabPage3
         '
@@ -432,7 +432,7 @@ Partial Class frmReset
         Me.CNSDLCAPTION.AppearanceHeader.Options.UseTextOptions = True
         Me.CNSDLCAPTION.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.CNSDLCAPTION.Caption = "Particulars"
-        Me.CNSDLCAPTION.FieldName = "CAPTION"
+        Me.CNSDLCAPTION.FieldName = "CCONTROLCAPTION"
         Me.CNSDLCAPTION.Name = "CNSDLCAPTION"
         Me.CNSDLCAPTION.Visible = True
         Me.CNSDLCAPTION.VisibleIndex = 0
@@ -461,9 +461,9 @@ Partial Class frmReset
         Me.RepositoryItemCheckEdit3.AutoHeight = False
         Me.RepositoryItemCheckEdit3.Caption = "Check"
         Me.RepositoryItemCheckEdit3.Name = "RepositoryItemCheckEdit3"
-        Me.RepositoryItemCheckEdit3.ValueChecked = "1"
+        Me.RepositoryItemCheckEdit3.ValueChecked = "Y"
         Me.RepositoryItemCheckEdit3.ValueGrayed = "0"
-        Me.RepositoryItemCheckEdit3.ValueUnchecked = "0"
+        Me.RepositoryItemCheckEdit3.ValueUnchecked = "N"
         '
         'imgResetMandatory
         '

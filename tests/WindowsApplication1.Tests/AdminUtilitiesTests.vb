@@ -762,12 +762,15 @@ Public Class AdminUtilitiesTests
             Try
                 Dim fields = Function(screen As Form, grid As String) CType(Member(screen, grid), DataTable)
                 Dim link = Sub(screen As Form, name As String) CType(Member(screen, name), DevExpress.XtraEditors.HyperLinkEdit).ShowBrowser()
+                ' The user ticks a field's Mandatory box in each list, as shown under its caption.
+                Dim tick = Sub(screen As Form, view As String) OtherMastersTests.OnCell(CType(Member(screen, view), DevExpress.XtraGrid.Views.Grid.GridView), 0, "NMANDATORY", Nothing, Keys.Space)
                 Dim mandatory = Open(Of WindowsApplication1.FrmSetMandatory)(menu, "mnumandatory")
                 LoginTests.Answering(Sub() link(mandatory, "hleRefresh"))
-                For Each grid In {"moLDViewGrid", "moCDSLViewGrid", "moNSDLViewGrid"}
-                    fields(mandatory, grid).Rows(0)("NMANDATORY") = "Y"
+                For Each grid In {({"moLDViewGrid", "grVwLDBackOffice"}), ({"moCDSLViewGrid", "grVwLDCDSL"}), ({"moNSDLViewGrid", "grVwLDNSDL"})}
+                    If CStr(fields(mandatory, grid(0)).Rows(0)("NMANDATORY")) <> "Y" Then tick(mandatory, grid(1))
                 Next
                 Assert.Contains("Mandatory Fields Updated Successfully", AnsweringYes(Sub() link(mandatory, "hleSave")))
+                Assert.Contains("Dealer Code", OtherMastersTests.Doing(Sub() link(mandatory, "hleExcel")))
                 ' The two screens lock each other's menu items, and Exit frees them on the program's own menu, so Reset
                 ' Mandatory opens from a new login's menu: it lists the mandatory fields, and the LD one unticked is no
                 ' longer mandatory.
@@ -777,7 +780,7 @@ Public Class AdminUtilitiesTests
                 Dim reset = Open(Of WindowsApplication1.frmReset)(menu, "mnuResetDisplay")
                 LoginTests.Answering(Sub() link(reset, "hleRefresh"))
                 Assert.Equal("Dealer Code", fields(reset, "moLDViewGrid").Rows.Cast(Of DataRow).Single()("CCONTROLCAPTION"))
-                fields(reset, "moLDViewGrid").Rows(0)("NMANDATORY") = "N"
+                tick(reset, "grVwLDBackOffice")
                 Assert.Contains("Mandatory Fields Updated Successfully", AnsweringYes(Sub() link(reset, "hleSave")))
                 LoginTests.Answering(Sub() link(reset, "hleRefresh"))
                 Assert.Equal({0, 1, 1}, {"moLDViewGrid", "moCDSLViewGrid", "moNSDLViewGrid"}.Select(Function(g) fields(reset, g).Rows.Count).ToArray())
