@@ -144,6 +144,18 @@ BEGIN
   END IF;
   oresult := '99|' || i5;
 END $$;
+-- Its code check (CheckCodeExist) reads the code column of the table its period mapping names, both BrokCode:
+-- the codes the save keeps.
+CREATE VIEW zensatro.brokcode AS SELECT cbrokcode AS brokcode FROM zensatro.tbldefinebroker;
+-- Its list, slab grid and record queries (TORVEDOR's getNormalDeviceBrok) read the back office's brokerage lists.
+CREATE SCHEMA IF NOT EXISTS files;
+GRANT USAGE ON SCHEMA files TO dba;
+ALTER DEFAULT PRIVILEGES IN SCHEMA files GRANT ALL ON TABLES TO dba;
+CREATE TABLE files.ld_masters_ (brokcode varchar(20), scripcode varchar(20), name varchar(50), grade numeric, dis varchar(1));
+CREATE TABLE files.broklist_ (brokcode varchar(20), brokname varchar(100));
+CREATE TABLE files.lduser_ (brokcode varchar(20), firm varchar(10), userlevel numeric);
+CREATE TABLE files.lduserx__ (brokcode varchar(20));
+CREATE TABLE files.ld_slabbrok_ (name varchar(50));
 
 -- Product Scheme Master's save and delete (sp_Productschememasterccm, frmProductSchemeMaster): the scheme and its
 -- selected platforms, DP schemes, charges, e-mail and SMS plans, each list as rows ending in "|" of fields ending

@@ -1137,7 +1137,9 @@ Partial Public Class frmNormalDeviceBrok
             Return Ldmasterdetails
         End Get
     End Property
-    Private gcConnectionName As String = "0"
+    ' The query builder's last argument: "0" asks for its text encrypted with a salt for the other LD_DataTable
+    ' (LDconnection.vb, out of the build) to decrypt and cut off; this program's runs a query as it is given.
+    Private gcConnectionName As String = String.Empty
     Private gbLimitMenuItems As Boolean = False
     Private Const xcIncludeSpclChars As String = "'"
     Private Const TIME_EMPTY_RULE As String = "N"
@@ -1269,7 +1271,7 @@ Partial Public Class frmNormalDeviceBrok
     ''' <summary>The user, database and messages the screen's queries and saves use.</summary>
     Private NotInheritable Class psCCMSystemInfo
         Public Const mcCreateRowtoCustomer As Boolean = True
-        Public Const csSQLWithORAAP As String = "0"
+        Public Const csSQLWithORAAP As String = ""
         Public Shared ReadOnly Property UserNameCommon As TORVEDOR.clsconnection
             Get
                 Return LdSession

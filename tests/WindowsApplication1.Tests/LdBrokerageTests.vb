@@ -150,22 +150,27 @@ Public Class LdBrokerageTests
         LogIn()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
-        LoginTests.Answering(Sub()
-                                 menu.Show()
-                                 screen = OpenFromMenu(menu, "mnuNormalDeviceBrok")
-                             End Sub)
+        ' It opens with no message: its list and slab queries come plain, not encrypted for another data layer.
+        Assert.Empty(AnsweringYes(Sub()
+                                      menu.Show()
+                                      screen = OpenFromMenu(menu, "mnuNormalDeviceBrok")
+                                  End Sub))
         Dim manager = Toolbar(screen)
+        Dim add = Sub(name As String)
+                      AnsweringYes(Sub()
+                                       Click(manager, "Add")
+                                       Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1"
+                                       Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokCode").Text = "DB1"
+                                       Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokName").Text = name
+                                       Field(Of DevExpress.XtraEditors.TextEdit)(screen, "dtxtminbrok").Text = "5"
+                                       Click(manager, "Save")
+                                   End Sub)
+                  End Sub
         Try
-            ' The device list, the code check and the display after the save ask TORVEDOR's hidden queries, whose
-            ' errors are closed as the user does.
-            AnsweringYes(Sub()
-                             Click(manager, "Add")
-                             Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1"
-                             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokCode").Text = "DB1"
-                             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokName").Text = "DEVICE ONE"
-                             Field(Of DevExpress.XtraEditors.TextEdit)(screen, "dtxtminbrok").Text = "5"
-                             Click(manager, "Save")
-                         End Sub)
+            add("DEVICE ONE")
+            Assert.Equal("DEVICE ONE", Scalar("SELECT cbrokname FROM zensatro.tbldefinebroker WHERE cbrokcode = 'DB1'"))
+            ' The code check finds the saved code, so the same code is not saved again.
+            add("DEVICE AGAIN")
             Assert.Equal("DEVICE ONE", Scalar("SELECT cbrokname FROM zensatro.tbldefinebroker WHERE cbrokcode = 'DB1'"))
         Finally
             LoginTests.Answering(Sub()
