@@ -633,11 +633,20 @@ Namespace DevExpress.XtraEditors
             For Each b In Properties.Buttons
                 If Not b.Visible Then Continue For
                 Dim eb = b
-                Dim btn As New Button With {.Text = b.DisplayText(), .Image = b.Image, .Enabled = b.Enabled AndAlso Not Properties.ReadOnly,
+                Dim btn As New EditorButtonControl With {.Text = b.DisplayText(), .Image = b.Image, .Enabled = b.Enabled AndAlso Not Properties.ReadOnly,
                     .Width = If(b.Width > 0, b.Width, 20), .Height = Height, .Margin = Padding.Empty, .FlatStyle = FlatStyle.Flat, .TabStop = False}
                 AddHandler btn.Click, Sub() ClickButton(eb)
                 _strip.Controls.Add(btn)
             Next
+        End Sub
+    End Class
+
+    ''' <summary>A button of an editor: as in the library, a click on it takes no focus, so the box it stands beside is not
+    ''' left (which ran that box's leave-check, and a blank required list could not be opened by its own button).</summary>
+    Friend Class EditorButtonControl
+        Inherits Button
+        Public Sub New()
+            SetStyle(ControlStyles.Selectable, False)
         End Sub
     End Class
 
