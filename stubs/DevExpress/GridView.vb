@@ -1387,6 +1387,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
             MyBase.OnContentClick(e)
             grid.EndEdit()
         End Sub
+
+        ''' <summary>A click anywhere in the cell ticks it, as the library's check editor fills its cell (a click on the box is
+        ''' a content click already).</summary>
+        Protected Overrides Sub OnMouseClick(e As DataGridViewCellMouseEventArgs)
+            MyBase.OnMouseClick(e)
+            If e.Button = MouseButtons.Left AndAlso e.RowIndex >= 0 AndAlso Not GetContentBounds(e.RowIndex).Contains(e.Location) Then OnContentClick(New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
+        End Sub
     End Class
 
     Public Class CustomFilterDialogEventArgs

@@ -14,10 +14,17 @@ Public Class GlobalModificationTests
         Return Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, column))).ToList()
     End Function
 
-    ''' <summary>Ticks the Select cell of the client listed with this code as the user does, with Space on the cell.</summary>
+    ''' <summary>Ticks the Select cell of the client listed with this code as the user does, with one click in the cell
+    ''' beside its box.</summary>
     Private Shared Sub Tick(screen As Form, column As String, code As String)
         Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect")
-        OtherMastersTests.OnCell(grid, grid.LocateByValue(column, code), "Select", Nothing, Keys.Space)
+        Dim shown = grid.GridControl.Controls.OfType(Of DataGridView)().Single()
+        Dim cell = shown.Rows(grid.LocateByValue(column, code)).Cells.Cast(Of DataGridViewCell)().Single(Function(c) c.OwningColumn.DataPropertyName = "Select")
+        Dim box = shown.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.Right - 3, box.Top + box.Height \ 2, 0)
+        For Each stage In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(stage, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(shown, {click})
+        Next
     End Sub
 
     <Fact>
