@@ -758,6 +758,7 @@ Namespace DevExpress.XtraEditors
             _drop = New PopupDrop(Me) With {.AutoSize = True, .Padding = Padding.Empty}
             Dim host As New ToolStripControlHost(content) With {.Margin = Padding.Empty, .Padding = Padding.Empty, .AutoSize = False, .Size = content.Size}
             _drop.Items.Add(host)
+            AddHandler _drop.Closed, AddressOf DropClosed
             RaisePopupEvents()
             If IsHandleCreated Then _drop.Show(Me, New Point(0, Height))
         End Sub
@@ -765,6 +766,14 @@ Namespace DevExpress.XtraEditors
         Protected Sub RaisePopupEvents()
             RaiseEvent Popup(Me, EventArgs.Empty)
             Properties.RaisePopup(Me)
+        End Sub
+
+        ''' <summary>The popup closed by the user (a click outside it, its button, Escape or Enter) raises Closed, as a value taken
+        ''' from it does (the firm lists' Closed fills the branch and zone look-ups).</summary>
+        Private Sub DropClosed(sender As Object, e As ToolStripDropDownClosedEventArgs)
+            If sender IsNot _drop Then Return
+            _drop = Nothing
+            RaiseClosed(If(e.CloseReason = ToolStripDropDownCloseReason.Keyboard, PopupCloseMode.Cancel, PopupCloseMode.Normal))
         End Sub
 
         Protected Sub RaiseClosed(mode As PopupCloseMode)
@@ -776,13 +785,16 @@ Namespace DevExpress.XtraEditors
             Dim e As New CloseUpEventArgs(value, accept)
             RaiseEvent CloseUp(Me, e)
             Properties.RaiseCloseUp(Me, e)
-            If _drop IsNot Nothing Then _drop.Dismiss() : _drop = Nothing
+            Dim drop = _drop
+            _drop = Nothing
+            If drop IsNot Nothing Then drop.Dismiss()
             If e.AcceptValue Then ChangeEditValue(e.Value, True)
             RaiseClosed(If(accept, PopupCloseMode.Normal, PopupCloseMode.Cancel))
         End Sub
 
         Public Sub ClosePopup()
-            If _drop IsNot Nothing Then _drop.Dismiss() : _drop = Nothing
+            If _drop IsNot Nothing Then _drop.Dismiss()
+            _drop = Nothing
         End Sub
 
         Public Sub CancelPopup()

@@ -85,6 +85,14 @@ Partial Public Class CdslNsdlMastersTests
         Return OtherMastersTests.Doing(Sub() item.PerformClick(), answer, pick)
     End Function
 
+    ''' <summary>Opens the firm list and closes it, as the user does once the firms are ticked (its Closed fills the
+    ''' zone or branch look-up).</summary>
+    Private Shared Sub CloseFirmList(screen As Form)
+        Dim firms As DevExpress.XtraEditors.PopupBaseEdit = OtherMastersTests.Member(screen, "chkCboEditFirmNo")
+        firms.ShowPopup()
+        firms.ClosePopup()
+    End Sub
+
     Private Shared Function Count(sql As String) As Long
         Return CLng(OtherMastersTests.Rows(sql).Rows(0)(0))
     End Function
@@ -127,7 +135,7 @@ Partial Public Class CdslNsdlMastersTests
             Dim screen = region.Screen
             Press(screen, "Add")
             OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
-            screen.GetType().GetMethod("FillZonalCode", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing})
+            CloseFirmList(screen)
             OtherMastersTests.Member(screen, "leZonalCode").EditValue = "ZW"
             OtherMastersTests.Type(screen, "ctxtRegionCode", "RW1")
             OtherMastersTests.Type(screen, "ctxtRegionName", "Mumbai Region")
@@ -242,7 +250,7 @@ Partial Public Class CdslNsdlMastersTests
             Dim screen = opened.Screen
             Press(screen, "Add")
             OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
-            screen.GetType().GetMethod("FillBranchCode", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing})
+            CloseFirmList(screen)
             OtherMastersTests.Member(screen, "leBranch").EditValue = "BRF"
             OtherMastersTests.Type(screen, "ctxtFamilyCode", "FM1")
             OtherMastersTests.Type(screen, "ctxtFamilyName", "Shah Family")
@@ -309,7 +317,7 @@ Partial Public Class CdslNsdlMastersTests
             Dim screen = opened.Screen
             Press(screen, "Add")
             OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
-            screen.GetType().GetMethod("FillZonalCode", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing})
+            CloseFirmList(screen)
             OtherMastersTests.Member(screen, "leZonalCode").EditValue = "ZN"
             OtherMastersTests.Type(screen, "ctxtRegionCode", "RN1")
             OtherMastersTests.Type(screen, "ctxtRegionName", "Delhi Region")
