@@ -543,7 +543,7 @@ Namespace DevExpress.XtraEditors.Mask
                     Return Decimal.TryParse(text, d)
                 Case MaskType.RegEx, MaskType.Regular
                     If String.IsNullOrEmpty(EditMask) Then Return True
-                    If complete Then Return System.Text.RegularExpressions.Regex.IsMatch(text, "^(?:" & EditMask & ")$")
+                    If complete Then Return System.Text.RegularExpressions.Regex.IsMatch(text, "^(?:" & DigitsAsLiterals(EditMask) & ")$")
                     Return True
                 Case MaskType.DateTime, MaskType.DateTimeAdvancingCaret
                     If Not complete Then Return True
@@ -552,6 +552,12 @@ Namespace DevExpress.XtraEditors.Mask
                 Case Else
                     Return True
             End Select
+        End Function
+
+        ''' <summary>A mask's language has no back references: an escaped digit stands for the digit itself (the depository
+        ''' masters' DP id mask "((\+\8)?[IN]{2,2})(\d{6})"), where .NET's Regex looks for a group of that number.</summary>
+        Private Shared Function DigitsAsLiterals(mask As String) As String
+            Return System.Text.RegularExpressions.Regex.Replace(mask, "\\(\d)|\\.", Function(m) If(m.Groups(1).Success, m.Groups(1).Value, m.Value))
         End Function
     End Class
 End Namespace

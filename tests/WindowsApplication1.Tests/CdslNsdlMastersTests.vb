@@ -408,6 +408,8 @@ Partial Public Class CdslNsdlMastersTests
             Dim screen = opened.Screen
             Press(screen, "Add")
             OtherMastersTests.Type(screen, "cTxtDPID", "IN301234")
+            ' The user goes on to the name: the DP id's mask takes the id.
+            Assert.Empty(OtherMastersTests.Doing(Sub() CType(OtherMastersTests.Member(screen, "cTxtDPName"), Control).Focus()))
             OtherMastersTests.Type(screen, "cTxtDPName", "Western Securities")
             OtherMastersTests.Type(screen, "cTxtAddress1", "Nariman Point")
             OtherMastersTests.Type(screen, "cTxtPinCode", "400021")
