@@ -12,7 +12,8 @@ Namespace Oracle.ManagedDataAccess.Client
         Private ReadOnly Masked As New Regex(ChrW(1) & "(\d+)" & ChrW(2))
         Private ReadOnly Bind As New Regex("(?<![:\w]):([A-Za-z_][\w$#]*|\d+)")
         ' The first rewrite sends TRIM(x) as btrim(x), which db/120 also gives for a number or a date, as Oracle trims those;
-        ' MINUS is PostgreSQL's EXCEPT; a whole number selected as a column is numeric; the last parts a number from a word written right after it ("= 2and"), as Oracle reads them apart.
+        ' MINUS is PostgreSQL's EXCEPT; a whole number selected as a column is numeric; a number written right before a word ("= 2and") is parted from it, as Oracle reads them apart;
+        ' a single literal after IN without brackets ("x in '1,'", which Oracle takes as one value) gets them.
         Private ReadOnly Rewrites As (Pattern As Regex, Replacement As String)() = {
             (New Regex("(?<![\w.$#])TRIM\s*\((?!\s*(LEADING|TRAILING|BOTH)\b)", RegexOptions.IgnoreCase), "btrim("),
             (New Regex("\b([A-Za-z_][\w$#]*(?:\.[A-Za-z_][\w$#]*)?)\.NEXTVAL\b(?:@[A-Za-z_][\w$#]*)?", RegexOptions.IgnoreCase), "nextval('$1')"),
@@ -22,7 +23,8 @@ Namespace Oracle.ManagedDataAccess.Client
             (New Regex("(?<![\w.$#])MINUS(?![\w$#])", RegexOptions.IgnoreCase), "EXCEPT"),
             (New Regex("(?<=[\w$#""])@\s*[A-Za-z_][\w$#]*"), ""),
             (New Regex("(?<=(?:\bSELECT(?:\s+DISTINCT)?|,)\s*)(\d+)(?=\s+AS\b)", RegexOptions.IgnoreCase), "$1::numeric"),
-            (New Regex("(?<![\w.$#:])(\d+(?:\.\d+)?)(?=(?![eE]\d)[A-Za-z_])"), "$1 ")}
+            (New Regex("(?<![\w.$#:])(\d+(?:\.\d+)?)(?=(?![eE]\d)[A-Za-z_])"), "$1 "),
+            (New Regex("(?<![\w.$#])(IN\s*)(" & ChrW(1) & "\d+" & ChrW(2) & ")", RegexOptions.IgnoreCase), "$1($2)")}
         Private ReadOnly RownumLimit As New Regex("(?<![\w.])ROWNUM\s*(<=|<|=)\s*(\d+)", RegexOptions.IgnoreCase)
         Private ReadOnly Rownum As New Regex("(?<![\w.])ROWNUM\b", RegexOptions.IgnoreCase)
         ''' <summary>An UPDATE's table (with its owner) and alias: Oracle lets a column that SET assigns carry their name,

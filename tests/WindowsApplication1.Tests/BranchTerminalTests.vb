@@ -256,7 +256,8 @@ Public Class BranchTerminalTests
         Assert.DoesNotContain("HO", afterDelete)
     End Sub
 
-    ''' <summary>The back office terminal master saves a new terminal's codes for the chosen firm and lists it, changes its
+    ''' <summary>The back office terminal master checks a new terminal's code on leaving its box (its duplicate check runs without
+    ''' an error), saves the terminal's codes for the chosen firm and lists it, changes its
     ''' include/exclude code, and deletes it from all firms.</summary>
     <Fact>
     Public Sub BackOfficeTerminalIsSavedListedModifiedAndDeleted()
@@ -270,6 +271,7 @@ Public Class BranchTerminalTests
                                      Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmbFirmNumber").EditValue = "1"
                                      Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leexchangeCode").EditValue = "NSE"
                                      Field(Of Control)(screen, "cTxtTerminalNo").Text = "T0002"
+                                     Raise(Field(Of Control)(screen, "cTxtTerminalNo"), "OnValidating", New System.ComponentModel.CancelEventArgs())
                                      Field(Of Control)(screen, "cTxtIncludeExcludeCode").Text = "INC01"
                                      Field(Of Control)(screen, "cTxtJobbingClient").Text = "C0001"
                                      Field(Of Control)(screen, "cTxtDeliveryCode").Text = "D0001"
@@ -293,6 +295,7 @@ Public Class BranchTerminalTests
                                      screen.Dispose()
                                      menu.Hide()
                                  End Sub)
+        Assert.DoesNotContain(shown, Function(m) m.Contains("syntax error"))
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Saved Successfully")), String.Join(vbLf, shown))
         Assert.Contains("T0002", terminals)
         Assert.True(shown.Any(Function(m) m.EndsWith("Record Updated Successfully")), String.Join(vbLf, shown))
