@@ -256,7 +256,8 @@ Public Class BranchTerminalTests
         Assert.DoesNotContain("HO", afterDelete)
     End Sub
 
-    ''' <summary>The back office terminal master saves a new terminal's codes for the chosen firm and lists it, changes its
+    ''' <summary>The back office terminal master checks a new terminal's code on leaving its box (its duplicate check runs without
+    ''' an error), saves the terminal's codes for the chosen firm and lists it, changes its
     ''' include/exclude code, and deletes it from all firms.</summary>
     <Fact>
     Public Sub BackOfficeTerminalIsSavedListedModifiedAndDeleted()
