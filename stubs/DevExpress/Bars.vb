@@ -911,7 +911,7 @@ Namespace DevExpress.XtraBars
         ''' says: once the form shows, each control beside the docks takes its place again (from the back, so that the
         ''' order stays), and those that the form puts over its bars show above them. A top bar whose items would run
         ''' under such a control ends where the control begins and wraps its other items into a row below, growing its
-        ''' dock (and the user control that holds it).</summary>
+        ''' dock (and the user control that holds it); one whose items run past the form's edge goes on in a row below.</summary>
         Private Sub Restack()
             For Each parent In DockControls.Select(Function(d) d.Parent).Where(Function(p) p IsNot Nothing).Distinct().ToList()
                 For Each c In parent.Controls.Cast(Of Control)().Reverse().ToList()
@@ -921,7 +921,13 @@ Namespace DevExpress.XtraBars
             For Each dock In DockControls.Where(Function(d) d.Dock = DockStyle.Top AndAlso d.Parent IsNot Nothing)
                 Dim over = dock.Parent.Controls.Cast(Of Control)().Where(Function(c) c.Dock = DockStyle.None AndAlso c.Visible AndAlso c.Left > dock.Left AndAlso c.Bounds.IntersectsWith(dock.Bounds)).ToList()
                 Dim strips = dock.Controls.OfType(Of ToolStrip)().ToList()
-                If over.Count = 0 OrElse strips.Count = 0 Then Continue For
+                If strips.Count = 0 Then Continue For
+                If over.Count = 0 Then
+                    For Each strip In strips.Where(Function(t) t.Visible)
+                        WrapPastEdge(strip, dock.Parent.ClientSize.Width - dock.Left)
+                    Next
+                    Continue For
+                End If
                 Dim limit = over.Min(Function(c) c.Left)
                 If strips.All(Function(t) t.Items.Cast(Of ToolStripItem)().Where(Function(i) i.Available).All(Function(i) dock.Left + t.Left + i.Bounds.Right <= limit)) Then Continue For
                 Dim before = dock.Height
@@ -932,6 +938,30 @@ Namespace DevExpress.XtraBars
                 dock.PerformLayout()
                 Dim host = dock.Parent
                 If Not TypeOf host Is Form AndAlso host.Dock = DockStyle.Top AndAlso dock.Height > before Then host.Height += dock.Height - before
+            Next
+        End Sub
+
+        ''' <summary>A bar whose items run past the form's edge goes on in a strip of its own below it, with the items that
+        ''' do not fit (Mono's strips neither wrap nor show an overflow of a menu strip).</summary>
+        Private Shared Sub WrapPastEdge(strip As ToolStrip, width As Integer)
+            Dim x = strip.Padding.Left
+            Dim items = strip.Items.Cast(Of ToolStripItem)().ToList()
+            For n = 0 To items.Count - 1
+                If Not items(n).Available Then Continue For
+                x += items(n).Margin.Horizontal + items(n).GetPreferredSize(Size.Empty).Width
+                If x <= width OrElse n = 0 Then Continue For
+                Dim rest = DirectCast(Activator.CreateInstance(strip.GetType()), ToolStrip)
+                rest.Font = strip.Font
+                rest.Dock = strip.Dock
+                For Each i In items.Skip(n)
+                    strip.Items.Remove(i)
+                    rest.Items.Add(i)
+                Next
+                Dim parent = strip.Parent
+                parent.Controls.Add(rest)
+                parent.Controls.SetChildIndex(rest, parent.Controls.GetChildIndex(strip))
+                WrapPastEdge(rest, width)
+                Return
             Next
         End Sub
 

@@ -412,7 +412,10 @@ Public Class AdminUtilitiesTests
             Dim preview = CType(Member(screen, "PrintControl1"), DevExpress.XtraPrinting.Control.PrintControl)
             ' The text the preview bar's Watermark button asks for.
             preview.PrintingSystem.Watermark.Text = "H21 DRAFT"
-            Assert.Contains("Update Watermark image Successfully", AnsweringYes(Sub() CType(Member(screen, "cmdSaveWatermark"), DevExpress.XtraBars.BarItem).PerformClick()))
+            ' Its preview bar runs past the window's edge: the user clicks Save Watermark in the row it wraps into.
+            Dim save = AllControls(screen).OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).Single(Function(i) i.Text = "Save Watermark")
+            Assert.Equal(ToolStripItemPlacement.Main, save.Placement)
+            Assert.Contains("Update Watermark image Successfully", AnsweringYes(Sub() save.PerformClick()))
             screen.Dispose()
             CType(Member(menu, "mnuwatermark"), DevExpress.XtraBars.BarItem).Enabled = True
             screen = Open(Of WindowsApplication1.frmwatermark)(menu, "mnuwatermark")
