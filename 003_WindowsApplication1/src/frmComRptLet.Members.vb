@@ -25,6 +25,12 @@ Partial Public Class frmComRptLet
         CatchOperations(ex, frm)
     End Sub
 
+    ''' <summary>The wait window ("Loading...") that New shows closes once the screen has loaded: nothing built closed
+    ''' it, so it stayed over the screen, and over the menu after Exit.</summary>
+    Private Sub frmComRptLet_LoadEnds(sender As Object, e As EventArgs) Handles MyBase.Load
+        WaitForm.Instance(Nothing, Nothing) = False
+    End Sub
+
     ''' <summary>Called by New where the designer's call stands: builds the form's controls, which New then sets.</summary>
     Private Sub setdropdown()
         InitializeComponent()

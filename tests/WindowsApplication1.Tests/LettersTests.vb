@@ -40,6 +40,8 @@ Public Class LettersTests
             Assert.Equal(criteria, OtherMastersTests.Member(Of Control)(screen, "grpDateSelection").Text)
             Assert.False(Item(menu, "mnuEvlaliaWelcome").Enabled)
             Assert.False(Item(menu, itemName).Enabled)
+            ' The wait window that the screen showed while it loaded is gone.
+            Assert.DoesNotContain("Loading...", Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Where(Function(f) f.Visible).Select(Function(f) f.Caption))
             ' Exit asks first; Yes closes the screen.
             Assert.Equal({"Are you sure want to Close "}, OtherMastersTests.Press(screen, "btnExit"))
             Application.DoEvents()
