@@ -297,8 +297,27 @@ Namespace DevExpress.XtraEditors
         Public Property StyleController As IStyleController
         Public Property ToolTipController As ToolTipController
         Public Property ToolTipTitle As String
-        Public Property ToolTip As String
         Private _imageIndex As Integer = -1
+        Private _toolTip As String
+        Private _tip As Global.System.Windows.Forms.ToolTip
+
+        ''' <summary>The hint shown while the mouse rests on the button, by which a button whose picture is missing is known;
+        ''' shown whether or not its form is the active one (under a bare X server none is).</summary>
+        Public Property ToolTip As String
+            Get
+                Return _toolTip
+            End Get
+            Set(value As String)
+                _toolTip = value
+                If _tip Is Nothing Then _tip = New Global.System.Windows.Forms.ToolTip With {.ShowAlways = True}
+                _tip.SetToolTip(Me, value)
+            End Set
+        End Property
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then _tip?.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
 
         ''' <summary>The picture of the image list that the button shows: one that the list doesn't hold (a form whose
         ''' pictures are missing) shows none, as a button does; Mono's button would throw as it paints.</summary>
