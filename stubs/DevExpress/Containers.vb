@@ -1221,6 +1221,14 @@ Namespace DevExpress.XtraLayout
         CustomSize
     End Enum
 
+    Public Enum TextLocation
+        [Default]
+        Top
+        Left
+        Bottom
+        Right
+    End Enum
+
     ''' <summary>An item of a layout: a place, a caption and whether it shows.</summary>
     Public Class BaseLayoutItem
         Inherits Component
@@ -1239,7 +1247,7 @@ Namespace DevExpress.XtraLayout
         Public Property Size As Size
         Public Property TextSize As Size
         Public Property TextVisible As Boolean = True
-        Public Property TextLocation As Global.DevExpress.Utils.Locations
+        Public Property TextLocation As TextLocation
         Public Property TextAlignMode As TextAlignModeItem
         Public Property TextToControlDistance As Integer = 5
         Public Property AllowHotTrack As Boolean
@@ -1612,29 +1620,22 @@ Namespace DevExpress.XtraLayout
                 If item Is Nothing OrElse item.Control Is Nothing Then Continue For
                 Dim c = item.Control
                 If c.Parent IsNot Me Then Controls.Add(c)
-                Dim captionWidth = 0, captionHeight = 0
+                Dim captionWidth = 0
                 If item.TextVisible AndAlso Not String.IsNullOrEmpty(item.Text) Then
                     If item.CaptionLabel Is Nothing Then
                         item.CaptionLabel = New Label With {.AutoSize = False, .TextAlign = ContentAlignment.MiddleLeft}
                         Controls.Add(item.CaptionLabel)
                     End If
+                    captionWidth = If(item.TextSize.Width > 0, item.TextSize.Width, TextRenderer.MeasureText(item.Text, Font).Width) + item.TextToControlDistance
                     item.CaptionLabel.Text = item.Text
                     If item.AppearanceItemCaption.Options.UseFont Then item.CaptionLabel.Font = item.AppearanceItemCaption.Font
-                    Dim text = TextRenderer.MeasureText(item.Text, item.CaptionLabel.Font)
-                    If item.TextLocation = Global.DevExpress.Utils.Locations.Top Then
-                        ' The caption above the control, across the item.
-                        captionHeight = If(item.TextSize.Height > 0, item.TextSize.Height, text.Height) + item.TextToControlDistance
-                        item.CaptionLabel.Bounds = New Rectangle(at.X, at.Y, Math.Max(item.Size.Width, 20), captionHeight)
-                    Else
-                        captionWidth = If(item.TextSize.Width > 0, item.TextSize.Width, text.Width) + item.TextToControlDistance
-                        item.CaptionLabel.Bounds = New Rectangle(at.X, at.Y, captionWidth, Math.Max(item.Size.Height, 20))
-                    End If
+                    item.CaptionLabel.Bounds = New Rectangle(at.X, at.Y, captionWidth, Math.Max(item.Size.Height, 20))
                     item.CaptionLabel.Visible = shown AndAlso item.Visible
                 End If
-                ' The control fills its item after (or below) the caption, within the item's padding (2 on each side unless set).
+                ' The control fills its item after the caption, within the item's padding (2 on each side unless set).
                 Dim pad = item.Padding
                 If pad.Left = 0 AndAlso pad.Right = 0 AndAlso pad.Top = 0 AndAlso pad.Bottom = 0 Then pad = New Utils.Padding(2)
-                If item.Size.Width > 0 Then c.Bounds = New Rectangle(at.X + captionWidth + pad.Left, at.Y + captionHeight + pad.Top, Math.Max(10, item.Size.Width - captionWidth - pad.Left - pad.Right), Math.Max(10, item.Size.Height - captionHeight - pad.Top - pad.Bottom))
+                If item.Size.Width > 0 Then c.Bounds = New Rectangle(at.X + captionWidth + pad.Left, at.Y + pad.Top, Math.Max(10, item.Size.Width - captionWidth - pad.Left - pad.Right), Math.Max(10, item.Size.Height - pad.Top - pad.Bottom))
                 c.Visible = shown AndAlso item.Visible AndAlso item.ContentVisible
             Next
         End Sub

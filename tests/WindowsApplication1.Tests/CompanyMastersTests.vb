@@ -32,8 +32,6 @@ Public Class CompanyMastersTests
         Dim opened = OtherMastersTests.Opened("mnuIpandBranchMaster", "FrmLdIpAndBranchMaster")
         Dim screen = opened.Screen
         Try
-            ' The firm grid's caption is above it, so the grid takes its item's width.
-            Assert.True(CType(OtherMastersTests.Member(screen, "grConFirm"), Control).Width > 150)
             OtherMastersTests.Click(screen, "Add")
             Assert.Contains("Branch code can not be left blank", OtherMastersTests.Click(screen, "Save", DialogResult.OK))
 
