@@ -5,6 +5,11 @@ CREATE SCHEMA zensatro;
 -- Unqualified names find zensatro's tables; orafce's Oracle versions (schema oracle) come before
 -- PostgreSQL's own, so "date" is Oracle's date with its time of day.
 ALTER DATABASE ccm SET search_path = "$user", zensatro, public, oracle, pg_catalog;
+-- Oracle's to_date takes a month's name where its format has MM ('01-Jan-2026' for 'dd/mm/yyyy', as a date box
+-- formatted dd-MMM-yyyy gives it), which PostgreSQL's refuses: such a value is read with MON in the place of MM.
+CREATE FUNCTION public.to_date(value text, format text) RETURNS oracle.date LANGUAGE sql IMMUTABLE AS $$
+  SELECT oracle.to_date(value, CASE WHEN value ~ '[A-Za-z]' AND format !~* 'mon' THEN regexp_replace(format, 'mm', 'MON', 'i') ELSE format END)
+$$;
 -- Dates typed as dd/mm/yyyy, as the screens send them.
 ALTER DATABASE ccm SET datestyle = 'ISO, DMY';
 

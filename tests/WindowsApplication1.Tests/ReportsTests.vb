@@ -431,6 +431,9 @@ Public Class ReportsTests
         Using menu = LoggedInMenu()
             Dim screen = Open(Of WindowsApplication1.frmauditqueryclient)(menu, "RptClientWiseAudit")
             CType(Member(screen, "ctxtClientCode"), DevExpress.XtraEditors.TextEdit).Text = "C0002"
+            ' The dates as their boxes give them (01-Jan-2000), which the query reads as dd/mm/yyyy, as Oracle does.
+            CType(Member(screen, "ddpfromdt"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
+            CType(Member(screen, "ddptodt"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2099, 12, 31)
             ' Refresh lists the client's audited fields (TBLAUDITFIELDS) and the changes their audit table holds.
             Assert.Empty(LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
             Dim audit = CType(Member(screen, "grvwAuditDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
