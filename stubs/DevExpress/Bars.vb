@@ -919,11 +919,15 @@ Namespace DevExpress.XtraBars
                 Next
             Next
             For Each dock In DockControls.Where(Function(d) d.Dock = DockStyle.Top AndAlso d.Parent IsNot Nothing)
-                Dim over = dock.Parent.Controls.Cast(Of Control)().Where(Function(c) c.Dock = DockStyle.None AndAlso c.Visible AndAlso c.Left > dock.Left AndAlso c.Bounds.IntersectsWith(dock.Bounds)).ToList()
                 Dim strips = dock.Controls.OfType(Of ToolStrip)().ToList()
-                If over.Count = 0 OrElse strips.Count = 0 Then Continue For
+                Dim ends = strips.SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)().Where(Function(i) i.Available).Select(Function(i) dock.Left + t.Left + i.Bounds.Right)).ToList()
+                If ends.Count = 0 Then Continue For
+                ' A control that begins before the bar's first item ends (the address change's client group, placed
+                ' just below the bar's designed height) lies under the bar's row, which Mono's taller strip reaches.
+                Dim over = dock.Parent.Controls.Cast(Of Control)().Where(Function(c) c.Dock = DockStyle.None AndAlso c.Visible AndAlso c.Left >= ends.Min() AndAlso c.Bounds.IntersectsWith(dock.Bounds)).ToList()
+                If over.Count = 0 Then Continue For
                 Dim limit = over.Min(Function(c) c.Left)
-                If strips.All(Function(t) t.Items.Cast(Of ToolStripItem)().Where(Function(i) i.Available).All(Function(i) dock.Left + t.Left + i.Bounds.Right <= limit)) Then Continue For
+                If ends.All(Function(r) r <= limit) Then Continue For
                 Dim before = dock.Height
                 dock.Padding = New Padding(0, 0, Math.Max(0, dock.Right - limit), 0)
                 For Each strip In strips
