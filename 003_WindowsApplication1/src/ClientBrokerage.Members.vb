@@ -31,6 +31,15 @@ Public Class frmQuickSearch
         grdClients.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         Controls.Add(grdClients)
         Controls.Add(ctxtSearch)
+        ' The search box takes the typing as the form opens, the list below it.
+        ctxtSearch.TabIndex = 0
+        grdClients.TabIndex = 1
+    End Sub
+
+    ''' <summary>Opens on every client, which the text typed then filters.</summary>
+    Protected Overrides Sub OnLoad(e As EventArgs)
+        MyBase.OnLoad(e)
+        ctxtSearch_TextChanged(ctxtSearch, e)
     End Sub
 
     Private moClients As DataTable

@@ -3,7 +3,7 @@
 ' check boxes and buttons plainly in rows: the client's codes, names, status and buttons in grpClientDetails
 ' at the top, the PAN-wise list on pnlPANWiseModify, and the others on the tab of TabControl1 their names give (CDSL,
 ' NSDL, else LD). Captions, sizes and pictures were in the lost designer code and stay unset; the tabs take the names
-' they carry.
+' they carry, the form its menu item's caption.
 Partial Class frmAddressChangeMaster
 
     <System.Diagnostics.DebuggerStepThrough()>
@@ -990,6 +990,7 @@ Partial Class frmAddressChangeMaster
         Me.Controls.Add(Me.barDockControlBottom)
         Me.Controls.Add(Me.barDockControlTop)
         Me.Name = "frmAddressChangeMaster"
+        Me.Text = "Client Address Modification"
     End Sub
 
     ' Places the controls in the container, so many to a row of this width from this top, the container scrolling

@@ -58,8 +58,9 @@ Partial Public Class ClientModificationTests
         End Try
     End Sub
 
-    ''' <summary>Presses F10 on the address change and picks the client of this code in the quick search it opens;
-    ''' gives the messages shown.</summary>
+    ''' <summary>Presses F10 on the address change and picks the client of this code in the quick search it opens, as a
+    ''' user does: it opens on every client with its search box taking the typing (else it is closed unpicked), the
+    ''' text typed there filters the list and the first row found is picked; gives the messages shown.</summary>
     Private Shared Function AddressQuickSearch(screen As Form, code As String) As List(Of String)
         Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         Dim picker As New Timer With {.Interval = 1}
@@ -67,8 +68,13 @@ Partial Public Class ClientModificationTests
                                     Dim search = Application.OpenForms.OfType(Of WindowsApplication1.frmQuickSearch)().FirstOrDefault()
                                     If search Is Nothing OrElse Not search.Visible Then Return
                                     picker.Stop()
-                                    CType(search.GetType().GetProperty("ctxtSearch", flags).GetValue(search), Control).Text = code
+                                    Dim box = CType(search.GetType().GetProperty("ctxtSearch", flags).GetValue(search), Control)
                                     Dim grid = CType(search.GetType().GetProperty("grdClients", flags).GetValue(search), DataGridView)
+                                    If Not box.ContainsFocus OrElse grid.Rows.Count < 2 Then
+                                        search.Close()
+                                        Return
+                                    End If
+                                    box.Text = code
                                     grid.CurrentCell = grid.Rows(0).Cells(0)
                                     search.GetType().GetMethod("PickClient", flags).Invoke(search, Nothing)
                                 End Sub
