@@ -408,3 +408,12 @@ Partial Public Class FrmEmailSending
         End Function
     End Class
 End Class
+
+Partial Public Class WaitForm
+    ''' <summary>The release notes' load sets the window's text under this name before it fills its version boxes.</summary>
+    Public WriteOnly Property Status As String
+        Set(ByVal value As String)
+            Caption = value
+        End Set
+    End Property
+End Class

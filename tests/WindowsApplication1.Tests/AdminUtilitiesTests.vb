@@ -590,7 +590,10 @@ Public Class AdminUtilitiesTests
     Public Sub ReleaseNotesListAndExportTheNotesOfTheVersionsAsked()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
-            Dim notes = Open(Of WindowsApplication1.frmreleasenote)(menu, "mnuhelpupdates")
+            ' Its load fills the version boxes with the running version without an error.
+            Assert.Empty(LoginTests.Answering(Sub() CType(Member(menu, "mnuhelpupdates"), DevExpress.XtraBars.BarItem).PerformClick()))
+            Dim notes = menu.MdiChildren.OfType(Of WindowsApplication1.frmreleasenote)().Last()
+            Assert.NotEqual("", CType(Member(notes, "ctxtversionnoFrom"), Control).Text)
             CType(Member(notes, "ctxtversionnoFrom"), Control).Text = "1001"
             CType(Member(notes, "ctxtversionnoTo"), Control).Text = "1002"
             LoginTests.Answering(Sub() Toolbar(notes, "Refresh"))
