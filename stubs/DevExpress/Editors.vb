@@ -258,6 +258,7 @@ Namespace DevExpress.XtraEditors
         Private _refusedText As String
         Private Shared _leaveCheck As BaseEdit
         Private Shared _focusAsked As Control
+        Private Shared _leaving As BaseEdit
 
         ''' <summary>Focuses the editor; asked for during a leave-check, it is where that check leaves the focus.</summary>
         Public Shadows Function Focus() As Boolean
@@ -280,9 +281,19 @@ Namespace DevExpress.XtraEditors
             If Inner IsNot Nothing Then Item.AppearanceFocused.ApplyTo(Inner)
         End Sub
 
+        ''' <summary>As on Windows, a box that the focus passes through while another's Leave runs (its handler shows a message
+        ''' and puts the focus back on its own box) raises no Leave: Mono raised it, and two empty boxes' checks answered each
+        ''' other without end.</summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
-            MyBase.OnLeave(e)
-            Item.RaiseLeave(Me, e)
+            If _leaving Is Nothing Then
+                _leaving = Me
+                Try
+                    MyBase.OnLeave(e)
+                    Item.RaiseLeave(Me, e)
+                Finally
+                    _leaving = Nothing
+                End Try
+            End If
             OnPropertiesChanged()
             If Inner IsNot Nothing AndAlso Item.AppearanceFocused.Options.UseBackColor AndAlso Not Item.Appearance.Options.UseBackColor Then Inner.BackColor = SystemColors.Window
         End Sub
