@@ -43,6 +43,9 @@ Public Class WaitForm
                 moWaitForm.Refresh()
             ElseIf moWaitForm IsNot Nothing Then
                 moWaitForm.Close()
+                ' Mono's Close leaves a form that another's ShowDialog has disabled (a modal picker closing in its
+                ' Load the window its New showed): it stayed over the screens; Dispose takes it away.
+                If Not moWaitForm.IsDisposed Then moWaitForm.Dispose()
                 moWaitForm = Nothing
             End If
         End Set

@@ -464,6 +464,7 @@ Public Class UtiMastersTests
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         Dim saving = False
+        Dim waiting As New List(Of String)
         ' The bank accounts the master doesn't hold yet (other tests may have added some); the user ticks two.
         Dim free = Masters.Rows("select fibsacct from bankaccts where fibsacct not in (select cbankname from tblutibankmast) order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToList()
         Dim ticked = free.Take(2).ToList()
@@ -473,6 +474,8 @@ Public Class UtiMastersTests
                                        saving = True
                                        Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Masters.Member(f, "grvwSelect")
                                        shown.Add(String.Join(",", Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, "Name"))).OrderBy(Function(n) n)))
+                                       ' The wait window that the picker showed while it loaded is gone once it is open.
+                                       waiting.AddRange(Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Where(Function(w) w.Visible).Select(Function(w) w.Caption))
                                        For Each r In Enumerable.Range(0, view.RowCount).Where(Function(x) ticked.Contains(CStr(view.GetRowCellValue(x, "Name"))))
                                            view.SetRowCellValue(r, "Select", 1D)
                                        Next
@@ -498,6 +501,7 @@ Public Class UtiMastersTests
             t.Stop()
             Assert.Equal(2, ticked.Count)
             Assert.Equal({String.Join(",", free), "Records Inserted Successfully"}, shown)
+            Assert.Empty(waiting)
             Assert.Equal(ticked, Masters.Rows($"select cbankname from tblutibankmast where cbankname in ('{ticked(0)}', '{ticked(1)}') order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
         Finally
             t.Stop()
