@@ -84,7 +84,9 @@ Public Class frmUtiCityMast
           oToolBar.enabled = True
         End If
       Next
-      WaitForm.Instance("Loading...", Nothing) = True
+      ' The wait window that New showed closes once the screen has loaded, as its sibling masters' Load closes it
+      ' (this one set it True again, so "Loading..." stayed over the screen and the menu).
+      WaitForm.Instance("Loading...", Nothing) = False
     Catch ex As Exception
       CatchOperations(ex, Me)
     End Try

@@ -24,6 +24,8 @@ Public Class UtiMastersTests
         Dim opened = Masters.Opened(item, screenName)
         Dim screen = opened.Screen
         Try
+            ' The wait window that the screen showed while it loaded is gone.
+            Assert.DoesNotContain("Loading...", Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Where(Function(f) f.Visible).Select(Function(f) f.Caption))
             For Each row In {("11", firstName), ("12", secondName)}
                 Masters.Click(screen, "Add")
                 Masters.Type(screen, codeBox, row.Item1)
