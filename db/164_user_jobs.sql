@@ -11,3 +11,12 @@ INSERT INTO tblclientinward (cclientcode, naccounttype, cbranchcode, cmaker, cdo
 -- number the user types to upload its documents.
 INSERT INTO zensatro.tblckycupdated (nedittrannumber, ncommonclientnumber, nholder, dupdatedon, cmaker, cstatusflag)
   VALUES (7, 14301, 1, now(), 'CCMADMIN', 'U');
+-- Client Bulk Search (FrmDalvezoBulkSearch): two L&D clients of one PAN with the documents and cost rows its search joins,
+-- which the PAN typed finds.
+INSERT INTO tblclmast (ncommonclientnumber, cclientcode, cclientname) VALUES (16402, 'BULK1', 'BULK SEARCH ONE'), (16403, 'BULK2', 'BULK SEARCH TWO');
+INSERT INTO tblcldetails (ncommonclientnumber, cpannumber, cclientcity) VALUES (16402, 'BLKPS1640K', 'PUNE'), (16403, 'BLKPS1640K', 'NASIK');
+INSERT INTO tblldcldetails (ncommonclientnumber, cfirmnumber, cowncode) VALUES (16402, 'F01', 'BULK1'), (16403, 'F01', 'BULK2');
+INSERT INTO tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (16402, 'F01', 'BR01'), (16403, 'F01', 'BR02');
+INSERT INTO tblldclcontactinfo (ncommonclientnumber, cfirmnumber) VALUES (16402, 'F01'), (16403, 'F01');
+INSERT INTO tblldcldocuments (ncommonclientnumber, cpassportno) VALUES (16402, 'P16402'), (16403, 'P16403');
+INSERT INTO tblldclcostinfo (ncommonclientnumber, cstatus) VALUES (16402, 'A'), (16403, 'A');
