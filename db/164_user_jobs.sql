@@ -20,9 +20,10 @@ INSERT INTO tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES
 INSERT INTO tblldclcontactinfo (ncommonclientnumber, cfirmnumber) VALUES (16402, 'F01'), (16403, 'F01');
 INSERT INTO tblldcldocuments (ncommonclientnumber, cpassportno) VALUES (16402, 'P16402'), (16403, 'P16403');
 INSERT INTO tblldclcostinfo (ncommonclientnumber, cstatus) VALUES (16402, 'A'), (16403, 'A');
--- PCR Direct Transfer (frmPcrDirectTransfer): client PCRDT1's scan-verified request of 1 December 2026 (PCR16404, address),
--- which the screen lists from that date and moves on.
-INSERT INTO tblclmast (ncommonclientnumber, cclientcode, cclientname) VALUES (16404, 'PCRDT1', 'DIRECT TRANSFER CLIENT');
-INSERT INTO tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, dtrandate)
-  VALUES (16404, 16404, 'PCR16404', 'FRM16404', 'PCRDT1', 'F01', 'BR01', 'S', date '2026-12-01');
-INSERT INTO tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag) VALUES (16404, 16404, 2, 'F01', 'BR01', 'S');
+-- PCR Direct Transfer (frmPcrDirectTransfer) and Profile Change Request (FrmDalvezoPCR): client PCRDT1's scan-verified
+-- address change request of 1 December 2026 (PCR16404, form type 1), which the transfer lists from that date and moves on
+-- and the request screen's Browse finds.
+INSERT INTO tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype) VALUES (16404, 'PCRDT1', 'DIRECT TRANSFER CLIENT', 1);
+INSERT INTO tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, dtrandate, nformtype, caddressflag)
+  VALUES (16404, 16404, 'PCR16404', 'FRM16404', 'PCRDT1', 'F01', 'BR01', 'S', date '2026-12-01', 1, 'Y');
+INSERT INTO tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag) VALUES (16404, 16404, 3, 'F01', 'BR01', 'S');
