@@ -27,3 +27,17 @@ INSERT INTO tblclmast (ncommonclientnumber, cclientcode, cclientname, naccountty
 INSERT INTO tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, dtrandate, nformtype, caddressflag)
   VALUES (16404, 16404, 'PCR16404', 'FRM16404', 'PCRDT1', 'F01', 'BR01', 'S', date '2026-12-01', 1, 'Y');
 INSERT INTO tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag) VALUES (16404, 16404, 3, 'F01', 'BR01', 'S');
+-- Client Master Modification (frmClmastModification): client CM16490's contact change requests of the day the database is
+-- made, 16490 verified at its branch and 16491 punched, with their proposed mobile numbers, which Browse finds.
+INSERT INTO tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, ccommonbranchcode) VALUES (16490, 'CM16490', 'MODIFIED CLIENT', 1, 'T', 'HO');
+INSERT INTO tblcldetails (ncommonclientnumber, cclientfirstname, cclientlastname, cpannumber, cmobilenumber, cemailaddress)
+  VALUES (16490, 'MODIFIED', 'CLIENT', 'MODZZ1649K', '9000016490', 'client16490@example.com');
+INSERT INTO tblldcldetails (ncommonclientnumber, cfirmnumber, cbranchcode, cowncode, cterminalid) VALUES (16490, 'F30', 'B30', 'LD16490', 'UCC16490');
+INSERT INTO tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode, cuccclientcategory) VALUES (16490, 'F30', 'B30', 'Individual');
+INSERT INTO tblclupdate (ntrannumber, ncommonclientnumber, cpcrrequestno, cformnumber, cclientcode, cfirmnumber, cbranchcode, cstatusflag, ccontactflag, dtrandate, nserialno)
+  VALUES (16490, 16490, 'PCR016490', 'CM16490', 'CM16490', 'F30', 'B30', 'B', 'Y', current_date, 16490), (16491, 16490, 'PCR016491', 'CM16490', 'CM16490', 'F30', 'B30', 'A', 'Y', current_date, 16490);
+INSERT INTO tblclupdaterequest (ntrannumber, ncommonclientnumber, nreqtype, cfirmnumber, cbranchcode, cstatusflag, cusername)
+  VALUES (16490, 16490, 4, 'F30', 'B30', 'B', 'CCMADMIN'), (16491, 16490, 4, 'F30', 'B30', 'A', 'CCMADMIN');
+INSERT INTO tblcladdressupdated (ntrannumber, ncommonclientnumber, cfirmnumber, cmobilenumber, cemailaddress, cmobilerelation, cemailrelation, cfamilyflag)
+  VALUES (16490, 16490, 'F30', '9000016911', 'client16490@example.com', 'Self', 'Self', 'Y'), (16491, 16490, 'F30', '9000016922', 'client16490@example.com', 'Self', 'Self', 'Y');
+INSERT INTO tblcldetailsupdated (ntrannumber, ncommonclientnumber, cfirmnumber, neconfirmation, cpannumber) VALUES (16490, 16490, 'F30', 1, 'MODZZ1649K'), (16491, 16490, 'F30', 1, 'MODZZ1649K');

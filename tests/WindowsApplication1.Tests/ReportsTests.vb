@@ -477,12 +477,12 @@ Public Class ReportsTests
             Assert.Equal(4, audit.RowCount)
             Assert.Equal({"Punched", "Scan Verified", "Dispatch", "Verified"}, Enumerable.Range(0, 4).Select(Function(i) CStr(audit.GetRowCellValue(i, "Status"))))
             Assert.Equal("CCM ADMINISTRATOR", audit.GetRowCellValue(0, "EmpName"))
-            ' The MIS Report tab lists every request with its stages over the entire date range.
+            ' The MIS Report tab lists every request with its stages over the entire date range (db/164's requests of other screens among them).
             Dim tabs = CType(Member(screen, "tabmain"), DevExpress.XtraTab.XtraTabControl)
             tabs.SelectedTabPage = CType(Member(screen, "tbpagMISReports"), DevExpress.XtraTab.XtraTabPage)
             Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Refresh", "BarManagerRptAll")))
             Dim mis = CType(Member(screen, "grvwMIS"), DevExpress.XtraGrid.Views.Grid.GridView)
-            Assert.Equal({"PCR0001", "PCR0002"}, Enumerable.Range(0, mis.RowCount).Select(Function(i) CStr(mis.GetRowCellValue(i, "PCRNo"))))
+            Assert.Equal({"PCR0001", "PCR0002"}, Enumerable.Range(0, mis.RowCount).Select(Function(i) CStr(mis.GetRowCellValue(i, "PCRNo"))).Where(Function(p) p.StartsWith("PCR000")))
             Assert.Equal("Bank Request", mis.GetRowCellValue(0, "RequestType"))
             Assert.Equal("Call Confirm", mis.GetRowCellValue(1, "CallStatus"))
             ' Export shows the rows in the spreadsheet window.
