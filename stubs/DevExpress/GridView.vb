@@ -1379,12 +1379,31 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
         End Function
 
-        ''' <summary>Ticks or clears the cell through its editor (which ShowingEditor may refuse) and posts the value.</summary>
+        ''' <summary>
+        ''' Ticks or clears the cell through its editor (which ShowingEditor may refuse) and posts the value. As the library's
+        ''' in-place check editor does, the column's check editor first raises its events, the editor with the new state their
+        ''' sender: EditValueChanging (which may refuse the change), EditValueChanged, CheckedChanged and CheckStateChanged.
+        ''' </summary>
         Protected Overrides Sub OnContentClick(e As DataGridViewCellEventArgs)
             Dim grid = DataGridView
             If grid Is Nothing OrElse [ReadOnly] Then Return
             If Not IsInEditMode AndAlso Not grid.BeginEdit(False) Then Return
+            Dim before = Ticked(EditingCellFormattedValue)
             MyBase.OnContentClick(e)
+            Dim after = Ticked(EditingCellFormattedValue)
+            Dim cb = TryCast(TryCast(OwningColumn?.Tag, GridColumn)?.ColumnEdit, RepositoryItemCheckEdit)
+            If cb IsNot Nothing AndAlso after <> before Then
+                Using editor As New DevExpress.XtraEditors.CheckEdit
+                    editor.Properties.ValueChecked = cb.ValueChecked
+                    editor.Properties.ValueUnchecked = cb.ValueUnchecked
+                    editor.Checked = after
+                    Dim changing As New ChangingEventArgs(CheckValue(before), CheckValue(after))
+                    cb.RaiseEditValueChanging(editor, changing)
+                    If changing.Cancel Then grid.CancelEdit() : Return
+                    cb.RaiseEditValueChanged(editor, EventArgs.Empty)
+                    cb.RaiseCheckedChanged(editor)
+                End Using
+            End If
             grid.EndEdit()
         End Sub
 
@@ -1394,6 +1413,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             MyBase.OnMouseClick(e)
             If e.Button = MouseButtons.Left AndAlso e.RowIndex >= 0 AndAlso Not GetContentBounds(e.RowIndex).Contains(e.Location) Then OnContentClick(New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
         End Sub
+
+        Private Shared Function Ticked(formatted As Object) As Boolean
+            If TypeOf formatted Is CheckState Then Return DirectCast(formatted, CheckState) = CheckState.Checked
+            Return TypeOf formatted Is Boolean AndAlso CBool(formatted)
+        End Function
     End Class
 
     Public Class CustomFilterDialogEventArgs

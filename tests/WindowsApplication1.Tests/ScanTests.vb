@@ -262,10 +262,12 @@ Public Class ScanTests
                 Field(f, "leActype").EditValue = 1
                 handler("leActype_Validating", New System.ComponentModel.CancelEventArgs())
                 Quiet(Picking(Nothing, Sub() handler("btnRefresh_Click", EventArgs.Empty)))
-                grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
-                Assert.True(grid.FocusedRowHandle >= 0)
-                grid.FocusedColumn = grid.Columns("CLD")
-                handler("repCheckSelection_CheckStateChanged", EventArgs.Empty)
+                Dim ticked = grid.LocateByValue("CCLIENTCODE", "SCAN01")
+                Assert.True(ticked >= 0)
+                Dim rows = CType(Field(f, "grConClient"), Control).Controls.OfType(Of DataGridView)().Single()
+                Dim cell = rows.Rows(ticked).Cells.Cast(Of DataGridViewCell)().Single(Function(c) c.OwningColumn.HeaderText = "LD")
+                rows.CurrentCell = cell
+                GetType(DataGridView).GetMethod("OnCellContentClick", Any).Invoke(rows, {New DataGridViewCellEventArgs(cell.ColumnIndex, ticked)})
                 Assert.Equal({"Signature Record Created", "Signature Stored Successfully"}, Picking(sign, Sub() handler("btnScanSignature_Click", EventArgs.Empty)))
                 Assert.Contains("14301.bmp", ftp.Received)
 
