@@ -614,7 +614,7 @@ Public Class BranchTerminalTests
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
             LogIn()
             Dim menu As New WindowsApplication1.frmMenu()
-            Dim branches As New List(Of String), brokerages As New List(Of String)
+            Dim branches As New List(Of String), brokerages As New List(Of String), firms As New List(Of String)
             Dim shown = AnsweringYes(Sub()
                                          menu.Show()
                                          Dim screen = OpenFromMenu(menu, "mnubractivation")
@@ -626,15 +626,16 @@ Public Class BranchTerminalTests
                                              Dim branch = Field(Of Control)(screen, "ctxtBranchCode")
                                              branch.Text = "HO"
                                              Raise(branch, "OnValidating", New System.ComponentModel.CancelEventArgs())
-                                             Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFirmDetail").SetRowCellValue(0, "NSEL", 1)
+                                             ' The firm grid shows its firms' numbers, and the user ticks the first.
+                                             Dim firmGrid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFirmDetail")
+                                             firms.Add(CStr(firmGrid.GetRowCellValue(0, firmGrid.Columns("cfirmnumber"))))
+                                             firmGrid.SetRowCellValue(0, firmGrid.Columns("nsel"), 1)
                                              Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()
                                              Dim branchGrid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwBranchActivation")
                                              Dim brokGrid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwuserbrokerage")
                                              If pass = 1 Then
-                                                 ' The user ticks the branch HO and the jobbing code; the delivery code stays unticked.
-                                                 For r = 0 To branchGrid.RowCount - 1
-                                                     If CStr(branchGrid.GetRowCellValue(r, "CBRANCHCODE")) = "HO" Then branchGrid.SetRowCellValue(r, "CALLOWDPLOGIN", "Y")
-                                                 Next
+                                                 ' The user permits all branches and ticks the jobbing code; the delivery code stays unticked.
+                                                 Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkselectallBranch").Checked = True
                                                  For r = 0 To brokGrid.RowCount - 1
                                                      If CStr(brokGrid.GetRowCellValue(r, "CBROKCODE")) = "JOB01" Then brokGrid.SetRowCellValue(r, "CALLOWBROK", 1)
                                                  Next
@@ -652,6 +653,7 @@ Public Class BranchTerminalTests
                                          menu.Hide()
                                      End Sub)
             Assert.True(shown.Any(Function(m) m.EndsWith("::Branch Activation Saved Successfully")), String.Join(vbLf, shown))
+            Assert.Equal({"1", "1"}, firms)
             Assert.Equal(3, ftp.Received.Count)
             Assert.Contains("HO/Y", branches)
             Assert.Contains("JOB01/1", brokerages)
