@@ -689,7 +689,8 @@ Public Class BranchTerminalTests
                                      Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCommonBranch")
                                      For r = 0 To grid.RowCount - 1
                                          If CStr(grid.GetRowCellValue(r, "CCOMMONBRANCHCODE")) = "FORTC" Then
-                                             saved = String.Join("/", {"CFIRMNAME", "CLDBRANCHCODE", "NCDSLDPID", "CCDSLBRANCHCODE", "CNSDLDPID", "CNSDLBRANCHCODE"}.Select(Function(c) CStr(grid.GetRowCellValue(r, c)).Trim()))
+                                             ' What the list shows in its columns after the code's.
+                                             saved = String.Join("/", grid.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Skip(1).Select(Function(c) CStr(grid.GetRowCellValue(r, c)).Trim()))
                                          End If
                                      Next
                                      Toolbar(screen, "Edit")
