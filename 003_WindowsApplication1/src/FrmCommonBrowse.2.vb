@@ -74,7 +74,7 @@ Public Class FrmCommonBrowse
                 GridList = grvwBrowse.Columns.Select(Function(col) col.Width).Sum()
                 'Adjust the Browse Width
                 If Me.Text = "Browse : Client Master" Then
-                    Me.Width = pnWidth - 100
+                    Me.Width = GridList - 100
                 Else
                 End If
 
@@ -97,7 +97,7 @@ Public Class FrmCommonBrowse
                 End If
 
                 If Text = "Browse : CDSL Company Master Details" OrElse Text = "Browse : Master POA Assignment" OrElse Text = "Setup Accounts" Then
-                    Me.Width = pnWidth - 100
+                    Me.Width = GridList - 100
                 End If
 
                 SetGridFeatures(grvwBrowse)
