@@ -210,6 +210,25 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
+    ''' <summary>The CDSL group master's code check reads the other program's group table (CDSL_GROUP_TBL, db/168); a new code
+    ''' passes it, and the save answers that its data engine is not served.</summary>
+    <Fact>
+    Public Sub CdslGroupMasterChecksItsCodeAndAnswersThatItsSaveIsNotServed()
+        Dim opened = OtherMastersTests.Opened("mnuCDSLGroupMaster", "FrmCDSLGroupMaster")
+        Try
+            Dim screen = opened.Screen
+            Press(screen, "Add")
+            OtherMastersTests.Member(screen, "chkCboEditFirmNo").EditValue = "1"
+            OtherMastersTests.Type(screen, "ctxtGroupCode", "CG1")
+            OtherMastersTests.Type(screen, "ctxtGroupName", "Platinum")
+            Dim shown = Press(screen, "Save")
+            Assert.DoesNotContain(shown, Function(m) m.Contains("does not exist"))
+            Assert.Contains(shown, Function(m) m.Contains("is not served"))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>The rejection master adds a code with its reason in the depository's table, finds it again with Browse,
     ''' changes the reason and deletes it.</summary>
     <Theory>
