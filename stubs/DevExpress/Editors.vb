@@ -210,9 +210,9 @@ Namespace DevExpress.XtraEditors
         ''' <summary>As on Windows, a disabled editor left runs no leave-check, nor does one while another runs (Mono raises one as
         ''' the other's message box takes the focus); a check that puts the focus on a box (this one, as "can not be left
         ''' blank" does, or the next, as "go on to the courier" does) ends the move there: the move that raised it is dropped,
-        ''' and the focus goes to that box without checking this one again.</summary>
+        ''' and the focus goes to that box without checking this one again. A hidden box is not checked either (HiddenByItself).</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            If (Not Enabled AndAlso ContainsFocus) OrElse _leaveCheck IsNot Nothing Then Return
+            If (Not Enabled AndAlso ContainsFocus) OrElse HiddenByItself OrElse _leaveCheck IsNot Nothing Then Return
             If _checkedLeave Then
                 _checkedLeave = False
                 Return
@@ -281,6 +281,15 @@ Namespace DevExpress.XtraEditors
             If Inner IsNot Nothing Then Item.AppearanceFocused.ApplyTo(Inner)
         End Sub
 
+        ''' <summary>Hidden while its parent shows. Such a box is not left by the user: Windows moves the focus off a box as it is
+        ''' hidden or disabled, where Mono keeps it the form's active control and leaves it at the next move, so it neither takes
+        ''' its text nor shows its value again then, which would undo what code has set in it since.</summary>
+        Protected ReadOnly Property HiddenByItself As Boolean
+            Get
+                Return Not Visible AndAlso Parent IsNot Nothing AndAlso Parent.Visible
+            End Get
+        End Property
+
         ''' <summary>As on Windows, a box that the focus passes through while another's Leave runs (its handler shows a message
         ''' and puts the focus back on its own box) raises no Leave: Mono raised it, and two empty boxes' checks answered each
         ''' other without end.</summary>
@@ -294,7 +303,7 @@ Namespace DevExpress.XtraEditors
                     _leaving = Nothing
                 End Try
             End If
-            OnPropertiesChanged()
+            If Not HiddenByItself Then OnPropertiesChanged()
             If Inner IsNot Nothing AndAlso Item.AppearanceFocused.Options.UseBackColor AndAlso Not Item.Appearance.Options.UseBackColor Then Inner.BackColor = SystemColors.Window
         End Sub
 
@@ -369,6 +378,7 @@ Namespace DevExpress.XtraEditors
             AddHandler box.Enter, Sub() UpdateDisplay()
             ' Typed text becomes the value as the box is left, before it shows the value again (Leave comes before Validating).
             AddHandler box.Leave, Sub()
+                                      If HiddenByItself Then Return
                                       CommitText()
                                       UpdateDisplay()
                                   End Sub

@@ -402,7 +402,7 @@ Partial Public Class CdslNsdlMastersTests
     End Sub
 
     ''' <summary>The CDSL and NSDL holiday masters (the same screen from their items): a holiday for the firm saves as its
-    ''' participant's, Browse finds it by its DP id, Delete removes it.</summary>
+    ''' participant's, Browse finds it by its DP id, Edit changes it, Delete removes it.</summary>
     <Theory>
     <InlineData("mnuCDSLHolidayMaster", "CDSL Holiday Master", "dpcdsl")>
     <InlineData("mnuNSDLHolidayMaster", "NSDL Holiday Master", "dpnsdl")>
@@ -421,6 +421,11 @@ Partial Public Class CdslNsdlMastersTests
 
             Assert.Contains(PoaClick(screen, "Browse", "Gandhi Jayanti"), Function(m) m.EndsWith(": Gandhi Jayanti"))
             Assert.Equal("Gandhi Jayanti", PoaMember(screen, "ctxtDescription").Text)
+            ' Edit keeps the DP id that the record shows in the firm box, hidden since the save.
+            PoaClick(screen, "Edit")
+            PoaMember(screen, "ctxtDescription").Text = "Bapu Jayanti"
+            Assert.Contains($"ZENSATRO - {caption}: Holiday Updated Successfully", PoaClick(screen, "Save", "Yes"))
+            Assert.Equal(1, PoaRows($"select 1 from {schema}.tblholiday where dholidaydate = date '2026-10-02' and cholidaydescription = 'Bapu Jayanti'").Rows.Count)
             Assert.Contains($"ZENSATRO - {caption}: Holiday Deleted Successfully", PoaClick(screen, "Delete", "Yes"))
             Assert.Equal(0, PoaRows($"select 1 from {schema}.tblholiday where dholidaydate = date '2026-10-02'").Rows.Count)
         Finally
