@@ -63,16 +63,16 @@ ALTER TABLE zensatro.tblldcldpbank ADD COLUMN IF NOT EXISTS cfirmnumber varchar(
     ADD COLUMN IF NOT EXISTS cbranchcode varchar(4000);
 
 -- Clients of these screens (common client numbers 2401-2403, terminal ids UCC2401-UCC2403). Their L&D firm is the
--- program's default firm (gcdefaultfirm), which no login sets: ''.
+-- company's default firm (tblparameter.cdefaultfirm, db/050: '1'), which the login reads into gcdefaultfirm.
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype,
     cclientstatus) VALUES
 (2401, 'CB2401', 'MEERA KULKARNI', current_date, 1, 'T'),
 (2402, 'CB2402', 'ROHAN MEHTA', current_date, 1, 'T'),
 (2403, 'CB2403', 'SUNIL PATIL', current_date, 1, 'T');
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cterminalid, cowncode) VALUES
-(2401, 'HO', '', 'UCC2401', 'OWN2401'), (2402, 'HO', '', 'UCC2402', 'OWN2402'), (2403, 'HO', '', 'UCC2403', 'OWN2403');
+(2401, 'HO', '1', 'UCC2401', 'OWN2401'), (2402, 'HO', '1', 'UCC2402', 'OWN2402'), (2403, 'HO', '1', 'UCC2403', 'OWN2403');
 INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES
-(2401, '', 'HO'), (2402, '', 'HO'), (2403, '', 'HO');
+(2401, '1', 'HO'), (2402, '1', 'HO'), (2403, '1', 'HO');
 INSERT INTO zensatro.tblldcldeliverybrok (ncommonclientnumber, cdeliverybrokcode) VALUES (2401, 'DEL025'), (2402, 'DEL025');
 INSERT INTO zensatro.tblldcljobbingbrok (ncommonclientnumber, cjobbingbrokcode) VALUES (2401, 'JOB005'), (2402, 'JOB005');
 -- The area manager of branch HO, whom a reduction request is mailed to.
@@ -85,9 +85,9 @@ INSERT INTO zensatro.tblstockbrokcldetails (drequestdate, nbrokrequestnumber, cf
     cusername, ndeliverycurrentbrok, njobbingcurrentbrok, ndeliveryproposedbrok, njobbingproposedbrok, cremark,
     cbranchcode, cbruser, camuser, crmuser, cchuser, cstatusflag, cdeliveryproposedbrokcode, cjobbingproposedbrokcode,
     cdeliverycurrbrokcode, cjobbingcurrbrokcode) VALUES
-(current_date - 1, 0, '', 2402, 'CCMADMIN', 0.25, 0.05, 0, 0.02, 'LOYAL CLIENT', 'HO', 'BRHEAD', 'CBAREAMGR',
+(current_date - 1, 0, '1', 2402, 'CCMADMIN', 0.25, 0.05, 0, 0.02, 'LOYAL CLIENT', 'HO', 'BRHEAD', 'CBAREAMGR',
     'RMGR', 'CHEAD', 'Y', ' ', 'JOB002', 'DEL025', 'JOB005'),
-(current_date - 1, 0, '', 2403, 'CCMADMIN', 0.25, 0.05, 0.15, 0, 'HIGH VOLUME', 'HO', ' ', ' ', ' ', ' ', ' ',
+(current_date - 1, 0, '1', 2403, 'CCMADMIN', 0.25, 0.05, 0.15, 0, 'HIGH VOLUME', 'HO', ' ', ' ', ' ', ' ', ' ',
     'DEL015', ' ', 'DEL025', 'JOB005');
 
 -- Client fees modification (FrmClientFeesModification): the clients' NSDL and CDSL fee codes with their periods, and
@@ -240,13 +240,13 @@ INSERT INTO zensatro.tblccmiesubbranch (coperator, cbranchcode, callowdplogin) V
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype,
     cclientstatus) VALUES (2406, 'CB2406', 'ASHA NAIK', current_date, 1, 'T');
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cterminalid, cowncode) VALUES
-(2406, 'HO', '', 'UCC2406', 'OWN2406');
-INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (2406, '', 'HO');
+(2406, 'HO', '1', 'UCC2406', 'OWN2406');
+INSERT INTO zensatro.tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (2406, '1', 'HO');
 INSERT INTO zensatro.tblstockbrokcldetails (drequestdate, nbrokrequestnumber, cfirmnumber, ncommonclientnumber,
     cusername, ndeliverycurrentbrok, njobbingcurrentbrok, ndeliveryproposedbrok, njobbingproposedbrok, cremark,
     cbranchcode, cbruser, camuser, crmuser, cchuser, cstatusflag, cdeliveryproposedbrokcode, cjobbingproposedbrokcode,
     cdeliverycurrbrokcode, cjobbingcurrbrokcode) VALUES
-(current_date - 1, 0, '', 2406, 'CCMADMIN', 0.25, 0.05, 0.15, 0.05, 'LONG STANDING', 'HO', ' ', ' ', ' ', ' ', ' ',
+(current_date - 1, 0, '1', 2406, 'CCMADMIN', 0.25, 0.05, 0.15, 0.05, 'LONG STANDING', 'HO', ' ', ' ', ' ', ' ', ' ',
     'DEL015', 'JOB005', 'DEL025', 'JOB005');
 
 -- Client brokerage updation (frmClientBrokUpdation): a client's L&D firms (tblldclfirmnumber, with the back office's

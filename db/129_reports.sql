@@ -64,7 +64,7 @@ CREATE TABLE IF NOT EXISTS zensatro.tblcmcldocimages (ncommonclientnumber numeri
 UPDATE zensatro.tblclmast SET naccounttype = 1, cclientstatus = 'T', dtransmitdate = current_date,
     dfirsttransmitdate = current_date, ctransmittedby = 'CCMADMIN', cmaker = 'CCMADMIN'
  WHERE cclientcode IN ('C0001', 'C0002');
-UPDATE zensatro.tblldcldetails SET cfirmnumber = 'F01', crocode = 'RO1', czocode = 'ZO1';
+UPDATE zensatro.tblldcldetails SET cfirmnumber = coalesce(cfirmnumber, 'F01'), crocode = 'RO1', czocode = 'ZO1';
 INSERT INTO zensatro.tblaccounttype (naccounttype, caccountdesc) VALUES (1, 'LD ACCOUNT');
 INSERT INTO zensatro.tblcldetails (ncommonclientnumber, cpannumber, cmobilenumber) VALUES
 (1, 'ABCPR1234K', '9800000001'), (2, 'ABCPD5678L', '9800000002');

@@ -568,6 +568,7 @@ Public Class frmLogin0
                 gCAssigndummyfordpdetails = ldt.Rows(0)("CASSIGNDUMMYFORDPDETAILS").ToString
                 gcMultiFirm = ldt.Rows(0)("CMULTIFIRM").ToString
                 gcPancheckinallfirm = ldt.Rows(0)("CPANCHECKINGINALLLDFIRM").ToString
+                gcdefaultfirm = ldt.Rows(0)("CDEFAULTFIRM").ToString
                 gnidletime = ldt.Rows(0)("NIDLETIMEFORRECONNECT").ToString
                 gCPancheckinginLDforucc = ldt.Rows(0)("CPANCHECKINGINLDFORUCC").ToString
                 gcAutoupdate = ldt.Rows(0)("CAUTOUPDATEPATH").ToString.Trim

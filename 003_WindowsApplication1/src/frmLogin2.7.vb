@@ -260,6 +260,7 @@ Partial Public Class frmLogin
                         gCAssigndummyfordpdetails = lDsCCM.Tables("TBLPARAMETER").Rows(0)("CASSIGNDUMMYFORDPDETAILS").ToString
                         gcMultiFirm = lDsCCM.Tables("TBLPARAMETER").Rows(0)("CMULTIFIRM").ToString
                         gcPancheckinallfirm = lDsCCM.Tables("TBLPARAMETER").Rows(0)("CPANCHECKINGINALLLDFIRM").ToString
+                        gcdefaultfirm = lDsCCM.Tables("TBLPARAMETER").Rows(0)("CDEFAULTFIRM").ToString
                         gnidletime = lDsCCM.Tables("TBLPARAMETER").Rows(0)("NIDLETIMEFORRECONNECT").ToString
                         gCPancheckinginLDforucc = lDsCCM.Tables("TBLPARAMETER").Rows(0)("CPANCHECKINGINLDFORUCC").ToString
                         gcAutoupdate = lDsCCM.Tables("TBLPARAMETER").Rows(0)("CAUTOUPDATEPATH").ToString.Trim

@@ -7,7 +7,6 @@ Public Class ClientBrokerageTests
     ''' <summary>Logs in, clicks the menu item as the user does (frmMenu's own handler opens the screen) and gives the screen and the messages it showed.</summary>
     Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String), Optional user As String = Nothing, Optional password As String = "Ccm12345") As Form
         OtherMastersTests.LogIn(item, user, password)
-        ClientsInDefaultFirm()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
         shown = LoginTests.Answering(Sub()
@@ -19,15 +18,6 @@ Public Class ClientBrokerageTests
                                      End Sub)
         Return screen
     End Function
-
-    ''' <summary>
-    ''' The seeded clients' L&D firm is the program's default firm (gcdefaultfirm), which no login sets (''); db/129
-    ''' sets every seeded client's firm to F01 after db/124 seeds them, so the tests give theirs back.
-    ''' </summary>
-    Private Shared Sub ClientsInDefaultFirm()
-        Dim execute = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
-        execute.Invoke(Nothing, {"update tblldcldetails set cfirmnumber = '' where ncommonclientnumber between 2401 and 2403"})
-    End Sub
 
     Private Shared Sub Close(screen As Form)
         Dim menu = screen.MdiParent
