@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft.Office.Interop.Outlook (not the real library): Application.GetNamespace("MAPI") and
-' GetDefaultFolder, CreateItem(olMailItem) giving a MailItem with Subject, Body, Recipients.Add, Attachments.Add, Save
+' GetDefaultFolder, CreateItem(olMailItem) giving a MailItem with Subject, Body (or HTMLBody), Recipients.Add, Attachments.Add, Save
 ' and Send. Send hands the mail to System.Net.Mail.SmtpClient, which takes its settings from the program's config
 ' (system.net/mailSettings); where no SMTP host is set there, the message is written as an .eml file into
 ' <program folder>\Outbox. The sender is the config's "from" address, else <user>@<machine>.
@@ -53,6 +53,7 @@ Namespace Microsoft.Office.Interop.Outlook
 
         Public Property Subject As String = ""
         Public Property Body As String = ""
+        Public Property HTMLBody As String = ""
         Public ReadOnly Property Recipients As New Recipients
         Public ReadOnly Property Attachments As New Attachments
         Public ReadOnly Property Saved As Boolean
@@ -65,7 +66,8 @@ Namespace Microsoft.Office.Interop.Outlook
             Using message As New MailMessage()
                 If message.From Is Nothing Then message.From = New MailAddress(Environment.UserName & "@" & Environment.MachineName)
                 message.Subject = Subject
-                message.Body = Body
+                message.IsBodyHtml = HTMLBody <> ""
+                message.Body = If(message.IsBodyHtml, HTMLBody, Body)
                 For Each recipient In Recipients.Items
                     message.To.Add(recipient.Address)
                 Next

@@ -59,7 +59,7 @@ Public Class ClientBrokerageTests
 
     ''' <summary>
     ''' Brokerage reduction: a client's terminal id brings its current slabs; a proposed delivery slab with a remark is saved as
-    ''' the client's request (and mailed to its branch's area manager); without a remark the screen refuses the save.
+    ''' the client's request and mailed to its branch's area manager; without a remark the screen refuses the save.
     ''' </summary>
     <Fact>
     Public Sub BrokerageReductionSavesAClientsRequest()
@@ -85,7 +85,10 @@ Public Class ClientBrokerageTests
             Assert.Equal({screen.Text}, LoginTests.Answering(Sub() save.PerformClick()).Select(Function(caption) caption.Split(":"c)(0)))
             Assert.Equal(0, OtherMastersTests.Rows(requests).Rows.Count)
             remark.Text = "LOYAL CLIENT"
+            Dim outbox = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Outbox")
+            If IO.Directory.Exists(outbox) Then IO.Directory.Delete(outbox, True)
             LoginTests.Answering(Sub() save.PerformClick())
+            Assert.Contains("To: areamanager@localhost", IO.File.ReadAllText(IO.Directory.GetFiles(outbox, "*.eml").Single()))
             Dim saved = OtherMastersTests.Rows(requests)
             Assert.Equal("DEL015", saved.Rows.Cast(Of DataRow)().Single()("cdeliveryproposedbrokcode"))
             Assert.Equal(0.15D, CDec(saved.Rows(0)("ndeliveryproposedbrok")))
