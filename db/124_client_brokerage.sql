@@ -262,6 +262,10 @@ INSERT INTO zensatro.tblldclfirmnumber (ncommonclientnumber, cfirmnumber) VALUES
 INSERT INTO zensatro.tblldclchqprdet (ncommonclientnumber, cfirmnumber) VALUES (2406, '1');
 INSERT INTO zensatro.tblldcljobbingbrok (ncommonclientnumber, cjobbingbrokcode, cfirmnumber, cexchcode, cbooktype,
     dvalidupto, cgroupcode, nprouctcode) VALUES (2406, 'JOB01', '1', 'NSE', 'NORMAL', DATE '2999-12-31', 'N', 1);
+-- The client's L&D products in the firm (tblldclproduct), which the screen reads with its codes for the file it transmits.
+CREATE TABLE zensatro.tblldclproduct (ncommonclientnumber numeric, cfirmnumber varchar(10), nproductcode numeric,
+    cproductdescription varchar(100), cflag varchar(1), cstatusquo varchar(1), ndebit numeric, ncredit numeric);
+INSERT INTO zensatro.tblldclproduct VALUES (2406, '1', 1, 'EQUITY', 'Y', 'N', 0, 0);
 -- Oracle's DECODE of a value over six search/result pairs and a default, which its browse names (orafce's stop short
 -- of it): the result of the first search equal to the value, else the default.
 CREATE FUNCTION zensatro.decode(v anyelement, s1 anyelement, r1 text, s2 anyelement, r2 text, s3 anyelement, r3 text,

@@ -404,7 +404,7 @@ Public Class ClientBrokerageTests
     ''' <summary>
     ''' Client brokerage updation: Browse picks a client, whose L&D firm is chosen and whose grids show its codes per
     ''' exchange, book type and product: the jobbing grid its own code (JOB01 on the NSE normal book) and NIL for the
-    ''' firm's other book group.
+    ''' firm's other book group, with no error (its products are read too).
     ''' </summary>
     <Fact>
     Public Sub ClientBrokerageUpdationShowsAClientsBrokerage()
@@ -413,6 +413,7 @@ Public Class ClientBrokerageTests
         Try
             Dim found = OtherMastersTests.Click(screen, "Browse", pick:="CB2406")
             Assert.True("CB2406" = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtclientcode").Text, String.Join("|", found))
+            Assert.DoesNotContain(found, Function(caption) caption.Contains("Application Error"))
             Assert.Equal("1", CStr(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirm").EditValue))
             Dim jobbing = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldjobbingbrokerage")
             Dim codes = Enumerable.Range(0, jobbing.RowCount).Select(Function(r) CStr(jobbing.GetRowCellValue(r, "CBOOKTYPE")).Trim() & ":" & CStr(jobbing.GetRowCellValue(r, "CJOBBINGBROKCODE")).Trim()).ToList()
