@@ -284,10 +284,17 @@ Partial Public Class FrmClientFeesModification
 
         End If
 
-        ' Leaving edit mode below needs a result starting with "99" from exactly one depository.
-        ' Any other combination shows a message and returns with the form still in edit mode.
+        ' Leaving edit mode below needs a result starting with "99" from the one depository saved,
+        ' or from either of the two; otherwise a message shows and the form stays in edit mode.
         ' Substring(3) drops the two-character code and the character after it.
-        If lcResultNsdl <> "" Then
+        If lcResultNsdl <> "" And lcResultCdsl <> "" Then
+            If lcResultCdsl.Substring(0, 2) <> "99" And lcResultNsdl.Substring(0, 2) <> "99" Then
+                XtraMessageBox.Show(lcResultCdsl.Substring(3), "ZENSATRO - Client Fees Modification")
+                Exit Sub
+            Else
+                XtraMessageBox.Show(lcResultCdsl.Substring(3), "ZENSATRO - Client Fees Modification")
+            End If
+        ElseIf lcResultNsdl <> "" Then
             If lcResultNsdl.Substring(0, 2) = "99" And lcResultCdsl = "" Then
                 XtraMessageBox.Show(lcResultNsdl.Substring(3), "ZENSATRO - Client Fees Modification")
             Else
@@ -300,13 +307,6 @@ Partial Public Class FrmClientFeesModification
             Else
                 XtraMessageBox.Show(lcResultCdsl.Substring(3), "ZENSATRO - Client Fees Modification")
                 Exit Sub
-            End If
-        ElseIf lcResultNsdl <> "" And lcResultCdsl <> "" Then
-            If lcResultCdsl.Substring(0, 2) <> "99" And lcResultNsdl.Substring(0, 2) <> "99" Then
-                XtraMessageBox.Show(lcResultCdsl.Substring(3), "ZENSATRO - Client Fees Modification")
-                Exit Sub
-            Else
-                XtraMessageBox.Show(lcResultCdsl.Substring(3), "ZENSATRO - Client Fees Modification")
             End If
         End If
 

@@ -293,7 +293,8 @@ Public Class ClientBrokerageTests
 
     ''' <summary>
     ''' Client fees modification saves: after Edit the CDSL fee code is changed; Save writes both depositories' fees to
-    ''' their files, sends them by FTP and sp_feesmodification keeps them, read back from the client's fee tables.
+    ''' their files, sends them by FTP and sp_feesmodification keeps them, read back from the client's fee tables; the
+    ''' screen leaves edit mode, so Exit is offered again.
     ''' </summary>
     <Fact>
     Public Sub ClientFeesModificationSavesTheFees()
@@ -307,6 +308,7 @@ Public Class ClientBrokerageTests
                 cdsl.SetRowCellValue(0, "Fees Code", "CDSLSTAFF")
                 Dim saved = OtherMastersTests.Click(screen, "Save")
                 Assert.Contains(saved, Function(text) text.Contains("Fees Saved Successfully"))
+                Assert.True(OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Exit").Enabled, "still in edit mode")
                 Assert.Equal(2, ftp.Received.Count)
                 Dim fees = OtherMastersTests.Rows("select cfeesmaincode, dfromdate from tblcdslclfess where ncommonclientnumber = 2401")
                 Assert.Equal("CDSLSTAFF", fees.Rows.Cast(Of DataRow)().Single()(0))
