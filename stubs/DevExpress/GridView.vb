@@ -104,6 +104,14 @@ Namespace DevExpress.XtraGrid.Views.Base
                                                      _editedValue = cell.Value
                                                  End If
                                                  If _addedRow IsNot Nothing AndAlso RowKey(GetRow(e.RowIndex)) Is _addedRow Then _addedRow = Nothing
+                                                 ' A column with no field in the data (an unbound column) keeps the user's value as
+                                                 ' the view's own, which GetRowCellValue reads.
+                                                 Dim c = ColumnOf(e.ColumnIndex)
+                                                 If c IsNot Nothing AndAlso FieldType(c.FieldName) Is Nothing AndAlso TypeOf GetRow(e.RowIndex) Is DataRowView Then
+                                                     Dim key = RowKey(GetRow(e.RowIndex))
+                                                     If Not _unbound.ContainsKey(key) Then _unbound(key) = New Dictionary(Of String, Object)
+                                                     _unbound(key)(c.FieldName) = If(TypeOf cell Is GridCheckCell, DirectCast(cell, GridCheckCell).FieldValue(e.RowIndex), cell.Value)
+                                                 End If
                                                  OnCellValueChanged(e.RowIndex, ColumnOf(e.ColumnIndex), If(TypeOf cell Is GridCheckCell, GetRowCellValue(e.RowIndex, ColumnOf(e.ColumnIndex)), cell.Value))
                                              End Sub
             AddHandler Dgv.CellBeginEdit, Sub(s, e)
@@ -1365,6 +1373,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim cb = TryCast(TryCast(OwningColumn?.Tag, GridColumn)?.ColumnEdit, RepositoryItemCheckEdit)
             If cb Is Nothing Then Return ticked
             Return If(ticked, cb.ValueChecked, cb.ValueUnchecked)
+        End Function
+
+        ''' <summary>The value the cell holds (its editor's ValueChecked or ValueUnchecked), not its tick.</summary>
+        Friend Function FieldValue(rowIndex As Integer) As Object
+            Return MyBase.GetValue(rowIndex)
         End Function
 
         Protected Overrides Function GetValue(rowIndex As Integer) As Object

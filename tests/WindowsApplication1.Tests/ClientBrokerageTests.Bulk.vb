@@ -54,7 +54,12 @@ Partial Public Class ClientBrokerageTests
 
             ' Sub-broker 1 takes its shares; the other three slots none.
             Dim bse = Enumerable.Range(0, exchanges.RowCount).Single(Function(r) CStr(exchanges.GetRowCellValue(r, "exchange_code")) = "BSE")
-            exchanges.SetRowCellValue(bse, "Client", 1)
+            ' The exchange is ticked by a click on its cell, as the user does (its check column has no field in the data).
+            Dim rows = Field(Of Control)(screen, "grConExchange").Controls.OfType(Of DataGridView)().Single()
+            Dim tick = rows.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) CType(c.Tag, DevExpress.XtraGrid.Columns.GridColumn).FieldName = "Client").Index
+            rows.CurrentCell = rows.Rows(bse).Cells(tick)
+            GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(rows, {New DataGridViewCellMouseEventArgs(tick, bse, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+            Assert.Equal(1, CInt(exchanges.GetRowCellValue(bse, "Client")))
             Field(Of TextEdit)(screen, "ctxtsubcode1").Text = "SB2401"
             For Each share In {"jobbing", "delivery", "futures", "options", "slbm"}
                 For slot = 1 To 4
