@@ -516,7 +516,9 @@ CREATE TABLE zensatro.tblstockspecific (ncommonclientnumber numeric, cschemecode
 CREATE TABLE zensatro.tblutispecificbank (ncommonclientnumber numeric, cchequenumber varchar(20), crecieptno varchar(20),
     cdescription varchar(200), cchequestatus varchar(40), creversalbrokflag varchar(1) DEFAULT 'N');
 INSERT INTO zensatro.tblstockspecific (ncommonclientnumber, cschemecode) VALUES (1, 'SPC1');
-INSERT INTO zensatro.tblbrokscheme (cschemecode, cfirmnumber, crevertcschemecode) VALUES ('SPC1', '1', 'SCH0');
+-- Its scheme as the brokerage scheme master saves one (which shows it as it opens): a name, charges and margins.
+INSERT INTO zensatro.tblbrokscheme (cschemecode, cfirmnumber, cschemedesc, nacopcharges, nmarginmoneymin, nmarginmoneymax,
+    crevertcschemecode) VALUES ('SPC1', '1', 'SPECIAL SCHEME', 0, 0, 0, 'SCH0');
 INSERT INTO zensatro.tblutispecificbank (ncommonclientnumber, cchequenumber, crecieptno, cdescription, cchequestatus, creversalbrokflag)
 VALUES (1, '123456', 'R0001', 'REFUND', 'Cheque Refundable', 'N');
 INSERT INTO zensatro.tblbrokschemedel (cschemecode, cfirmnumber, cdeliverybrokcode, cexchcode, cgroupcode, nprouctcode)

@@ -310,10 +310,12 @@ Public Class LdBrokerageTests
             LogIn("mnuBrokSchemeMaster")
             Dim menu As New WindowsApplication1.frmMenu()
             Dim screen As Form = Nothing
-            LoginTests.Answering(Sub()
-                                     menu.Show()
-                                     screen = OpenFromMenu(menu, "mnuBrokSchemeMaster")
-                                 End Sub)
+            ' It opens on the first scheme (db/121's SPC1) with no error.
+            Dim opening = LoginTests.Answering(Sub()
+                                                   menu.Show()
+                                                   screen = OpenFromMenu(menu, "mnuBrokSchemeMaster")
+                                               End Sub)
+            Assert.DoesNotContain(opening, Function(caption) caption.Contains("Application Error"))
             Dim manager = Field(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
             Dim desc = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtSchemeDesc")
             Dim acop = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtACOPcharges")
