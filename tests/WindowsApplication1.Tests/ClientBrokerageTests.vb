@@ -7,7 +7,6 @@ Public Class ClientBrokerageTests
     ''' <summary>Logs in, clicks the menu item as the user does (frmMenu's own handler opens the screen) and gives the screen and the messages it showed.</summary>
     Private Shared Function OpenFromMenu(item As String, ByRef shown As List(Of String), Optional user As String = Nothing, Optional password As String = "Ccm12345") As Form
         OtherMastersTests.LogIn(item, user, password)
-        ClientsInDefaultFirm()
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
         shown = LoginTests.Answering(Sub()
@@ -19,15 +18,6 @@ Public Class ClientBrokerageTests
                                      End Sub)
         Return screen
     End Function
-
-    ''' <summary>
-    ''' The seeded clients' L&D firm is the program's default firm (gcdefaultfirm), which no login sets (''); db/129
-    ''' sets every seeded client's firm to F01 after db/124 seeds them, so the tests give theirs back.
-    ''' </summary>
-    Private Shared Sub ClientsInDefaultFirm()
-        Dim execute = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
-        execute.Invoke(Nothing, {"update tblldcldetails set cfirmnumber = '' where ncommonclientnumber between 2401 and 2403"})
-    End Sub
 
     Private Shared Sub Close(screen As Form)
         Dim menu = screen.MdiParent
@@ -69,7 +59,7 @@ Public Class ClientBrokerageTests
 
     ''' <summary>
     ''' Brokerage reduction: a client's terminal id brings its current slabs; a proposed delivery slab with a remark is saved as
-    ''' the client's request (and mailed to its branch's area manager); without a remark the screen refuses the save.
+    ''' the client's request and mailed to its branch's area manager; without a remark the screen refuses the save.
     ''' </summary>
     <Fact>
     Public Sub BrokerageReductionSavesAClientsRequest()
@@ -95,7 +85,10 @@ Public Class ClientBrokerageTests
             Assert.Equal({screen.Text}, LoginTests.Answering(Sub() save.PerformClick()).Select(Function(caption) caption.Split(":"c)(0)))
             Assert.Equal(0, OtherMastersTests.Rows(requests).Rows.Count)
             remark.Text = "LOYAL CLIENT"
+            Dim outbox = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Outbox")
+            If IO.Directory.Exists(outbox) Then IO.Directory.Delete(outbox, True)
             LoginTests.Answering(Sub() save.PerformClick())
+            Assert.Contains("To: areamanager@localhost", IO.File.ReadAllText(IO.Directory.GetFiles(outbox, "*.eml").Single()))
             Dim saved = OtherMastersTests.Rows(requests)
             Assert.Equal("DEL015", saved.Rows.Cast(Of DataRow)().Single()("cdeliveryproposedbrokcode"))
             Assert.Equal(0.15D, CDec(saved.Rows(0)("ndeliveryproposedbrok")))
@@ -300,7 +293,8 @@ Public Class ClientBrokerageTests
 
     ''' <summary>
     ''' Client fees modification saves: after Edit the CDSL fee code is changed; Save writes both depositories' fees to
-    ''' their files, sends them by FTP and sp_feesmodification keeps them, read back from the client's fee tables.
+    ''' their files, sends them by FTP and sp_feesmodification keeps them, read back from the client's fee tables; the
+    ''' screen leaves edit mode, so Exit is offered again.
     ''' </summary>
     <Fact>
     Public Sub ClientFeesModificationSavesTheFees()
@@ -314,6 +308,7 @@ Public Class ClientBrokerageTests
                 cdsl.SetRowCellValue(0, "Fees Code", "CDSLSTAFF")
                 Dim saved = OtherMastersTests.Click(screen, "Save")
                 Assert.Contains(saved, Function(text) text.Contains("Fees Saved Successfully"))
+                Assert.True(OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Exit").Enabled, "still in edit mode")
                 Assert.Equal(2, ftp.Received.Count)
                 Dim fees = OtherMastersTests.Rows("select cfeesmaincode, dfromdate from tblcdslclfess where ncommonclientnumber = 2401")
                 Assert.Equal("CDSLSTAFF", fees.Rows.Cast(Of DataRow)().Single()(0))
@@ -411,7 +406,7 @@ Public Class ClientBrokerageTests
     ''' <summary>
     ''' Client brokerage updation: Browse picks a client, whose L&D firm is chosen and whose grids show its codes per
     ''' exchange, book type and product: the jobbing grid its own code (JOB01 on the NSE normal book) and NIL for the
-    ''' firm's other book group.
+    ''' firm's other book group, with no error (its products are read too).
     ''' </summary>
     <Fact>
     Public Sub ClientBrokerageUpdationShowsAClientsBrokerage()
@@ -420,6 +415,7 @@ Public Class ClientBrokerageTests
         Try
             Dim found = OtherMastersTests.Click(screen, "Browse", pick:="CB2406")
             Assert.True("CB2406" = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtclientcode").Text, String.Join("|", found))
+            Assert.DoesNotContain(found, Function(caption) caption.Contains("Application Error"))
             Assert.Equal("1", CStr(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirm").EditValue))
             Dim jobbing = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldjobbingbrokerage")
             Dim codes = Enumerable.Range(0, jobbing.RowCount).Select(Function(r) CStr(jobbing.GetRowCellValue(r, "CBOOKTYPE")).Trim() & ":" & CStr(jobbing.GetRowCellValue(r, "CJOBBINGBROKCODE")).Trim()).ToList()
