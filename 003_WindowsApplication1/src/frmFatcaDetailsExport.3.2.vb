@@ -66,6 +66,7 @@ Partial Public Class frmFatcaDetailsExport
             If loDt IsNot Nothing AndAlso loDt.Rows.Count > 0 Then
                 grvConFatcaExport.DataSource = loDt
             Else
+                WaitForm.Instance("Loading...") = False
                 XtraMessageBox.Show("No Data Found", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                 Exit Sub
             End If

@@ -267,7 +267,7 @@ Public Class FileImportTests
     ''' <summary>
     ''' FATCA details export: Refresh lists the firm's unexported clients with FATCA details; Export sends the ticked
     ''' clients' list by FTP, Sp_Fatcafileldccm writes their FATCA declaration into the export file and marks them
-    ''' exported, and the file is fetched into the folder the user picks; the exported client is listed no more.
+    ''' exported, and the file is fetched into the folder the user picks; with both exported, Refresh finds no data.
     ''' </summary>
     <Fact>
     Public Sub FatcaExportWritesTheTickedClientsDeclaration()
@@ -283,6 +283,7 @@ Public Class FileImportTests
             Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
             Assert.Contains("FT1472", listed())
             grid.SetRowCellValue(listed().IndexOf("FT1471"), "Select", 1D)
+            grid.SetRowCellValue(listed().IndexOf("FT1472"), "Select", 1D)
             ' The export file is named by the time of the click (day, year, hour, second): click early in a second.
             Do While Now.Millisecond > 300 : Threading.Thread.Sleep(50) : Loop
             Dim fetched = IO.Path.Combine(folder, "FATCA_ExportClientList" & Now.ToString("ddyyyyhhss") & ".csv")
@@ -290,11 +291,12 @@ Public Class FileImportTests
                 shown = OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Export").PerformClick(), file:=fetched)
                 Assert.Single(ftp.Received)
             End Using
-            Assert.Equal({"Do You Want To Export", "1 Records Exported"}, shown.Take(2))
+            Assert.Equal({"Do You Want To Export", "2 Records Exported"}, shown.Take(2))
             Assert.EndsWith("Saved in " & fetched, shown.Last())
-            Assert.Equal({"FT1471|SANJAY GUPTA|ABCPG1471N|IN|DELHI|IN|ABCPG1471N|C|I|01"}, IO.File.ReadAllLines(fetched))
-            Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
-            Assert.DoesNotContain("FT1471", listed())
+            Assert.Equal({"FT1471|SANJAY GUPTA|ABCPG1471N|IN|DELHI|IN|ABCPG1471N|C|I|01", "FT1472|ALKA MISHRA|ABCPM1472P|IN|AGRA|IN|ABCPM1472P|C|I|02"}, IO.File.ReadAllLines(fetched))
+            ' Nothing is left to export: the screen says so and closes its wait window.
+            Assert.Equal({"No Data Found"}, OtherMastersTests.Click(screen, "Refresh"))
+            Assert.DoesNotContain("Loading...", Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Where(Function(f) f.Visible).Select(Function(f) f.Caption))
         Finally
             IO.Directory.Delete(folder, True)
             OtherMastersTests.Leave(opened)
