@@ -301,7 +301,7 @@ Partial Class frmLDClientImport
         Me.GridColumn6.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.GridColumn6.Caption = "Select"
         Me.GridColumn6.ColumnEdit = Me.Repochkld
-        Me.GridColumn6.FieldName = "ckbox"
+        Me.GridColumn6.FieldName = "NSEL"
         Me.GridColumn6.Name = "chkecks"
         Me.GridColumn6.Visible = True
         Me.GridColumn6.VisibleIndex = 0
@@ -323,8 +323,8 @@ Partial Class frmLDClientImport
         Me.GridColumn4.AppearanceHeader.Options.UseFont = True
         Me.GridColumn4.AppearanceHeader.Options.UseTextOptions = True
         Me.GridColumn4.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.GridColumn4.Caption = "CLNO"
-        Me.GridColumn4.FieldName = "CLNO"
+        Me.GridColumn4.Caption = "Client Code"
+        Me.GridColumn4.FieldName = "Client Code"
         Me.GridColumn4.Name = "Col1"
         Me.GridColumn4.OptionsColumn.AllowEdit = False
         Me.GridColumn4.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Count)})
@@ -338,8 +338,8 @@ Partial Class frmLDClientImport
         Me.GridColumn5.AppearanceHeader.Options.UseFont = True
         Me.GridColumn5.AppearanceHeader.Options.UseTextOptions = True
         Me.GridColumn5.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.GridColumn5.Caption = "NAME1"
-        Me.GridColumn5.FieldName = "NAME1"
+        Me.GridColumn5.Caption = "Client Name"
+        Me.GridColumn5.FieldName = "Client Name"
         Me.GridColumn5.Name = "Col2"
         Me.GridColumn5.OptionsColumn.AllowEdit = False
         Me.GridColumn5.Visible = True

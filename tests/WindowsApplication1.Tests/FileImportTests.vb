@@ -84,7 +84,8 @@ Public Class FileImportTests
         Try
             Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirmNumber").EditValue = "1"
             Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientList")
-            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client Code"))).ToList()
+            ' The codes as its code column shows them.
+            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, grid.VisibleColumns(1)))).ToList()
             OtherMastersTests.Click(screen, "Refresh")
             Assert.Contains("LC1461", listed())
             Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkSelectAll").Checked = False
