@@ -92,6 +92,7 @@ INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, d
 (1464, 'CK1464', 'PRIYA NAIR', current_date, 1), (1465, 'CK1465', 'ARUN DAS', current_date, 1);
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode, cterminalid) VALUES
 (1464, 'HO', '1', 'BO1464', 'T1464'), (1465, 'HO', '1', 'BO1465', 'T1465');
+INSERT INTO zensatro.tblcldetails (ncommonclientnumber) VALUES (1464), (1465);
 INSERT INTO zensatro.tblccmkracldetails (ncommonclientnumber, nholder, centitycode) VALUES (1464, 1, 'CVLKRA');
 
 CREATE PROCEDURE zensatro.sp_bulkckycimport(OUT oresult varchar, icimportfile varchar, inholder numeric,

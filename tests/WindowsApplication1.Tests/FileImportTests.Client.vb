@@ -82,7 +82,7 @@ Partial Public Class FileImportTests
         Dim screen = opened.Screen
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "bulk1474.txt")
         Try
-            IO.File.WriteAllLines(file, {"Back Office Code,Email ID", "BO1474,gopal1474@localhost", "BO1479,nobody@localhost"})
+            IO.File.WriteAllLines(file, {"Back Office Code,Email ID", "BO1474,gopal1474@localhost", "BO1464,priya1464@localhost", "BO1479,nobody@localhost"})
             Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbBulkOption").Text = "Email ID"
             Dim importButton = OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Import")
             Dim waitFor = Sub(done As Func(Of Boolean))
@@ -106,10 +106,11 @@ Partial Public Class FileImportTests
                                                 waitFor(Function() succeeded.Text <> "")
                                             End Sub)
             Assert.Equal({"Data Imported"}, shown)
-            Assert.Equal("1", succeeded.Text)
+            Assert.Equal("2", succeeded.Text)
             Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grConMain").DataSource, DataTable)
-            Assert.Equal({"Success:BO1474", "Failure:BO1479"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("Status") & ":" & r("Back Office Code")).ToArray())
-            Assert.Equal("gopal1474@localhost", OtherMastersTests.Rows("select cemailaddress from tblcldetails where ncommonclientnumber = 14774").Rows(0)(0))
+            Assert.Equal({"Success:BO1474", "Success:BO1464", "Failure:BO1479"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("Status") & ":" & r("Back Office Code")).ToArray())
+            Dim kept = OtherMastersTests.Rows("select ncommonclientnumber, cemailaddress from tblcldetails where ncommonclientnumber in (14774, 1464) order by 1")
+            Assert.Equal({"1464:priya1464@localhost", "14774:gopal1474@localhost"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
         Finally
             IO.File.Delete(file)
             OtherMastersTests.Leave(opened)
