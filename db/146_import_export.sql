@@ -220,7 +220,7 @@ BEGIN
     INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype)
       VALUES (n, r.formcode, r.cname, current_date, r.accounttype);
     INSERT INTO zensatro.tblcldetails (ncommonclientnumber) VALUES (n);
-    INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cfirmnumber, cbranchcode) VALUES (n, icfirmnumber, 'HO');
+    INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cfirmnumber, cbranchcode, cowncode) VALUES (n, icfirmnumber, 'HO', r.formcode);
     INSERT INTO zensatro.tblimportlog VALUES (lntran, r.formcode, icfirmnumber, 1, icuserid, now(), 'S', icfilename, '',
       'CLIMP', 'Informational');
   END LOOP;

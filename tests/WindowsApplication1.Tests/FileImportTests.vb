@@ -217,8 +217,9 @@ Public Class FileImportTests
                 Assert.Single(ftp.Received)
             End Using
             Assert.Equal({"Do You Want To Import", "1 Client(s) Imported"}, shown)
-            Dim kept = OtherMastersTests.Rows("select m.cclientname, d.cfirmnumber from tblclmast m join tblldcldetails d on d.ncommonclientnumber = m.ncommonclientnumber where m.cclientcode = 'KF1468'")
-            Assert.Equal({"SEEMA JAIN:1"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+            ' Its own code is the form's, which the firm's other imports compare (LD Client Import lists the codes not held).
+            Dim kept = OtherMastersTests.Rows("select m.cclientname, d.cfirmnumber, d.cowncode from tblclmast m join tblldcldetails d on d.ncommonclientnumber = m.ncommonclientnumber where m.cclientcode = 'KF1468'")
+            Assert.Equal({"SEEMA JAIN:1:KF1468"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
             Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grconImportStats").DataSource, DataTable)
             Assert.Equal({"KF1468:Success"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("ClientCode") & ":" & r("Status")).ToArray())
             Assert.Equal({"KF1469"}, listed().ToArray())
