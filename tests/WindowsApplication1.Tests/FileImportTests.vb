@@ -84,7 +84,8 @@ Public Class FileImportTests
         Try
             Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirmNumber").EditValue = "1"
             Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientList")
-            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client Code"))).ToList()
+            ' The codes as its code column shows them.
+            Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, grid.VisibleColumns(1)))).ToList()
             OtherMastersTests.Click(screen, "Refresh")
             Assert.Contains("LC1461", listed())
             Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkSelectAll").Checked = False
@@ -216,8 +217,9 @@ Public Class FileImportTests
                 Assert.Single(ftp.Received)
             End Using
             Assert.Equal({"Do You Want To Import", "1 Client(s) Imported"}, shown)
-            Dim kept = OtherMastersTests.Rows("select m.cclientname, d.cfirmnumber from tblclmast m join tblldcldetails d on d.ncommonclientnumber = m.ncommonclientnumber where m.cclientcode = 'KF1468'")
-            Assert.Equal({"SEEMA JAIN:1"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+            ' Its own code is the form's, which the firm's other imports compare (LD Client Import lists the codes not held).
+            Dim kept = OtherMastersTests.Rows("select m.cclientname, d.cfirmnumber, d.cowncode from tblclmast m join tblldcldetails d on d.ncommonclientnumber = m.ncommonclientnumber where m.cclientcode = 'KF1468'")
+            Assert.Equal({"SEEMA JAIN:1:KF1468"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
             Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grconImportStats").DataSource, DataTable)
             Assert.Equal({"KF1468:Success"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("ClientCode") & ":" & r("Status")).ToArray())
             Assert.Equal({"KF1469"}, listed().ToArray())
@@ -267,7 +269,7 @@ Public Class FileImportTests
     ''' <summary>
     ''' FATCA details export: Refresh lists the firm's unexported clients with FATCA details; Export sends the ticked
     ''' clients' list by FTP, Sp_Fatcafileldccm writes their FATCA declaration into the export file and marks them
-    ''' exported, and the file is fetched into the folder the user picks; the exported client is listed no more.
+    ''' exported, and the file is fetched into the folder the user picks; with both exported, Refresh finds no data.
     ''' </summary>
     <Fact>
     Public Sub FatcaExportWritesTheTickedClientsDeclaration()
@@ -283,6 +285,7 @@ Public Class FileImportTests
             Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
             Assert.Contains("FT1472", listed())
             grid.SetRowCellValue(listed().IndexOf("FT1471"), "Select", 1D)
+            grid.SetRowCellValue(listed().IndexOf("FT1472"), "Select", 1D)
             ' The export file is named by the time of the click (day, year, hour, second): click early in a second.
             Do While Now.Millisecond > 300 : Threading.Thread.Sleep(50) : Loop
             Dim fetched = IO.Path.Combine(folder, "FATCA_ExportClientList" & Now.ToString("ddyyyyhhss") & ".csv")
@@ -290,11 +293,12 @@ Public Class FileImportTests
                 shown = OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Export").PerformClick(), file:=fetched)
                 Assert.Single(ftp.Received)
             End Using
-            Assert.Equal({"Do You Want To Export", "1 Records Exported"}, shown.Take(2))
+            Assert.Equal({"Do You Want To Export", "2 Records Exported"}, shown.Take(2))
             Assert.EndsWith("Saved in " & fetched, shown.Last())
-            Assert.Equal({"FT1471|SANJAY GUPTA|ABCPG1471N|IN|DELHI|IN|ABCPG1471N|C|I|01"}, IO.File.ReadAllLines(fetched))
-            Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
-            Assert.DoesNotContain("FT1471", listed())
+            Assert.Equal({"FT1471|SANJAY GUPTA|ABCPG1471N|IN|DELHI|IN|ABCPG1471N|C|I|01", "FT1472|ALKA MISHRA|ABCPM1472P|IN|AGRA|IN|ABCPM1472P|C|I|02"}, IO.File.ReadAllLines(fetched))
+            ' Nothing is left to export: the screen says so and closes its wait window.
+            Assert.Equal({"No Data Found"}, OtherMastersTests.Click(screen, "Refresh"))
+            Assert.DoesNotContain("Loading...", Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Where(Function(f) f.Visible).Select(Function(f) f.Caption))
         Finally
             IO.Directory.Delete(folder, True)
             OtherMastersTests.Leave(opened)
