@@ -224,15 +224,16 @@ Partial Friend Class FrmSpreadSheet
             currentWorkSheet("C3").AutoFitColumns()
             currentWorkSheet(LastTableHdrColumn & "9").AutoFitColumns()
             Dim lnFromCol As Object
-            ' Starts the title three columns before the last one, moved up to 3 when the result is
-            ' 1 or 2. For example, ActualLastColumn 5 gives 2, raised to 3.
+            ' Starts the title three columns before the last one, moved up to 3 (D, right of the
+            ' letterhead) when the result is less. For example, ActualLastColumn 5 gives 2, raised to
+            ' 3; a table of one column (ActualLastColumn 2) gives -1, raised to 3, its title in D.
             lnFromCol = ActualLastColumn - 3
             If lnFromCol = 2 Then
                 lnFromCol = lnFromCol + 1
-            ElseIf lnFromCol = 1 Then
-                lnFromCol = lnFromCol + 2
+            ElseIf lnFromCol < 2 Then
+                lnFromCol = 3
             End If
-            oRange = currentWorkSheet.Item(moSprdShtHelper.Alphabets(lnFromCol) & "3" & ":" & moSprdShtHelper.Alphabets(ActualLastColumn - 1) & "4")
+            oRange = currentWorkSheet.Item(moSprdShtHelper.Alphabets(lnFromCol) & "3" & ":" & moSprdShtHelper.Alphabets(Math.Max(lnFromCol, ActualLastColumn - 1)) & "4")
             oFormat = oRange.BeginUpdateFormatting
             Try
                 oFormat.Font.Size = 18

@@ -297,7 +297,10 @@ Public Class AdminUtilitiesTests
                 OtherMastersTests.Doing(Sub() Toolbar(domain, "Browse"), pick:=name)
                 Assert.Equal(name, box.Text)
             Next
-            Assert.Contains("h21.example.com", OtherMastersTests.Doing(Sub() Toolbar(domain, "Excel")))
+            ' Its sheet of one column takes its title with no error before it.
+            Dim exported = OtherMastersTests.Doing(Sub() Toolbar(domain, "Excel"))
+            Assert.Contains("h21.example.com", exported)
+            Assert.DoesNotContain(exported, Function(t) t.Contains("Index was outside"))
             ' The same name again is refused.
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
             box.Text = "h21.example.com"
