@@ -229,21 +229,26 @@ BEGIN
     WHERE cpledgeeboid = trim(icboid);
     oresult := '99Record Saved Successfully'; RETURN;
   END IF;
-  IF upper(icuact) IN ('U', 'D') THEN
-    DELETE FROM zensatro.tblpledgeepreference WHERE cpledgeeboid = trim(icboid);
-    IF upper(icuact) = 'D' THEN oresult := '99Record Deleted Successfully'; RETURN; END IF;
-  END IF;
-  FOREACH lcdp IN ARRAY string_to_array(icfirmnumber, ',') LOOP
-    CONTINUE WHEN trim(lcdp) = '';
-    SELECT nfirmnumber INTO lnfirm FROM zensatro.tblcompany
-    WHERE nfirmnumber::text = trim(lcdp) OR trim(CASE WHEN inmenuindex = 2 THEN ndpid::text ELSE cdpid END) = trim(lcdp);
-    IF lnfirm IS NULL THEN oresult := '98ERR: Firm ' || trim(lcdp) || ' does not exist'; RETURN; END IF;
-    IF EXISTS (SELECT 1 FROM zensatro.tblpledgeepreference WHERE nfirmnumber = lnfirm AND cpledgeeboid = trim(icboid)) THEN
-      oresult := '98ERR: BO ID ' || trim(icboid) || ' already exists'; RETURN;
+  -- A firm refused keeps none of the firms listed (the block's changes are undone with its error).
+  BEGIN
+    IF upper(icuact) IN ('U', 'D') THEN
+      DELETE FROM zensatro.tblpledgeepreference WHERE cpledgeeboid = trim(icboid);
+      IF upper(icuact) = 'D' THEN oresult := '99Record Deleted Successfully'; RETURN; END IF;
     END IF;
-    INSERT INTO zensatro.tblpledgeepreference (nfirmnumber, cpledgeeboid, cpledgeeboname, npreference)
-    VALUES (lnfirm, trim(icboid), trim(icboname), inpreference);
-  END LOOP;
+    FOREACH lcdp IN ARRAY string_to_array(icfirmnumber, ',') LOOP
+      CONTINUE WHEN trim(lcdp) = '';
+      SELECT nfirmnumber INTO lnfirm FROM zensatro.tblcompany
+      WHERE nfirmnumber::text = trim(lcdp) OR trim(CASE WHEN inmenuindex = 2 THEN ndpid::text ELSE cdpid END) = trim(lcdp);
+      IF lnfirm IS NULL THEN RAISE EXCEPTION '98ERR: Firm % does not exist', trim(lcdp); END IF;
+      IF EXISTS (SELECT 1 FROM zensatro.tblpledgeepreference WHERE nfirmnumber = lnfirm AND cpledgeeboid = trim(icboid)) THEN
+        RAISE EXCEPTION '98ERR: BO ID % already exists', trim(icboid);
+      END IF;
+      INSERT INTO zensatro.tblpledgeepreference (nfirmnumber, cpledgeeboid, cpledgeeboname, npreference)
+      VALUES (lnfirm, trim(icboid), trim(icboname), inpreference);
+    END LOOP;
+  EXCEPTION WHEN raise_exception THEN
+    oresult := SQLERRM; RETURN;
+  END;
   oresult := '99Record Saved Successfully';
 END $$;
 

@@ -58,6 +58,8 @@ Partial Public Class frmPledgePreference
             grConFirmDetail.DataSource = Nothing
             dnFillDisplay.Enabled = False
             ctxtBOName.Enabled = False
+            ' The firm box that a refresh after a save hid takes the new account's firms.
+            ccboFirmnumber.Visible = True
             ccboFirmnumber.Focus()
         Catch lopExp As Exception
             CatchOperations(lopExp, Me)

@@ -626,6 +626,8 @@ Public Class AdminUtilitiesTests
             Dim fill = Sub()
                            LoginTests.Answering(Sub() Toolbar(screen, "Add"))
                            Dim firm = CType(Member(screen, "ccboFirmnumber"), DevExpress.XtraEditors.CheckedComboBoxEdit)
+                           ' Shown again for the next account after a save's refresh hid it.
+                           Assert.True(firm.Visible)
                            firm.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem)().Single(Function(i) CStr(i.Value) = "1").Checked = True
                            firm.RefreshEditValue()
                            CType(Member(screen, "ctxtBOID"), Control).Text = "1234567800000001"
@@ -633,6 +635,13 @@ Public Class AdminUtilitiesTests
                            CType(Member(screen, "ntxtPreference"), Control).Text = "1"
                        End Sub
             fill()
+            ' Firm 2, which has no DP, refuses the account, and firm 1 keeps none of it either (its save then is no repeat).
+            Dim firms = CType(Member(screen, "ccboFirmnumber"), DevExpress.XtraEditors.CheckedComboBoxEdit)
+            firms.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem)().Single(Function(i) CStr(i.Value) = "2").Checked = True
+            firms.RefreshEditValue()
+            Assert.Contains("Firm 2 does not exist", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            firms.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem)().Single(Function(i) CStr(i.Value) = "2").Checked = False
+            firms.RefreshEditValue()
             Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
             Dim listed = CType(CType(Member(screen, "grconPledgeDetails"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
             Assert.Equal("H21 PLEDGEE", listed.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BO ID")) = "1234567800000001")("BO Name"))
