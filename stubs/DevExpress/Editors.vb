@@ -285,7 +285,7 @@ Namespace DevExpress.XtraEditors
         ''' and puts the focus back on its own box) raises no Leave: Mono raised it, and two empty boxes' checks answered each
         ''' other without end.</summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
-            If _leaving Is Nothing Then
+            If _leaving Is Nothing AndAlso Not LeftForMdiParent() Then
                 _leaving = Me
                 Try
                     MyBase.OnLeave(e)
@@ -297,6 +297,15 @@ Namespace DevExpress.XtraEditors
             OnPropertiesChanged()
             If Inner IsNot Nothing AndAlso Item.AppearanceFocused.Options.UseBackColor AndAlso Not Item.Appearance.Options.UseBackColor Then Inner.BackColor = SystemColors.Window
         End Sub
+
+        ''' <summary>As on Windows, where a click on the MDI window's background or menu leaves the focus in its child, a box
+        ''' raises no Leave when Mono moves the focus there: a box's Leave check, whose message gave the focus back to that
+        ''' window as it closed, came again after each OK.</summary>
+        Private Function LeftForMdiParent() As Boolean
+            Dim f = FindForm()
+            If f Is Nothing OrElse Not f.IsMdiChild OrElse f.MdiParent Is Nothing Then Return False
+            Return f.MdiParent.ContainsFocus AndAlso Not f.MdiParent.MdiChildren.Any(Function(c) c.ContainsFocus)
+        End Function
 
         Protected Overrides Sub OnClick(e As EventArgs)
             MyBase.OnClick(e)
