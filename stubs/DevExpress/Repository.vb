@@ -289,6 +289,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property AppearanceDropDownHeader As New AppearanceObject
         Public Property PopupBorderStyle As PopupBorderStyles
         Public Property ShowPopupShadow As Boolean = True
+        ''' <summary>Whether a read-only editor opens its list (the callers set it as a Boolean).</summary>
+        Public Property AllowDropDownWhenReadOnly As Boolean = True
         Public Property CloseUpKey As Object
         Public Property PopupSizeable As Boolean = True
         Public Property ShowDropDown As ShowDropDown = ShowDropDown.SingleClick

@@ -219,7 +219,10 @@ Public Class AdminUtilitiesTests
     Public Sub CompanyParameterShowsTheParametersOfTheDatabaseAndClosesWhenConfirmed()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
-            Dim screen = Open(Of WindowsApplication1.frmParameter)(menu, "mnucompparameter")
+            ' Its load's sub-broker look-up no longer stops on a member of the editor ("... not found").
+            Dim opened = LoginTests.Answering(Sub() CType(Member(menu, "mnucompparameter"), DevExpress.XtraBars.BarItem).PerformClick())
+            Assert.DoesNotContain(opened, Function(t) t.Contains("AllowDropDownWhenReadOnly"))
+            Dim screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmParameter)().Last()
             Assert.Equal("2026", screen.Controls.Find("ntxtFromYear", True)(0).Text)
             Assert.Equal("2027", screen.Controls.Find("ntxtToYear", True)(0).Text)
             Assert.Equal("ftp://127.0.0.1/", screen.Controls.Find("ctxthostname", True)(0).Text)
