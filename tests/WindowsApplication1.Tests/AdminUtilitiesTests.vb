@@ -219,7 +219,10 @@ Public Class AdminUtilitiesTests
     Public Sub CompanyParameterShowsTheParametersOfTheDatabaseAndClosesWhenConfirmed()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
         Try
-            Dim screen = Open(Of WindowsApplication1.frmParameter)(menu, "mnucompparameter")
+            ' Its load's sub-broker look-up no longer stops on a member of the editor ("... not found").
+            Dim opened = LoginTests.Answering(Sub() CType(Member(menu, "mnucompparameter"), DevExpress.XtraBars.BarItem).PerformClick())
+            Assert.DoesNotContain(opened, Function(t) t.Contains("AllowDropDownWhenReadOnly"))
+            Dim screen = menu.MdiChildren.OfType(Of WindowsApplication1.frmParameter)().Last()
             Assert.Equal("2026", screen.Controls.Find("ntxtFromYear", True)(0).Text)
             Assert.Equal("2027", screen.Controls.Find("ntxtToYear", True)(0).Text)
             Assert.Equal("ftp://127.0.0.1/", screen.Controls.Find("ctxthostname", True)(0).Text)
@@ -297,7 +300,10 @@ Public Class AdminUtilitiesTests
                 OtherMastersTests.Doing(Sub() Toolbar(domain, "Browse"), pick:=name)
                 Assert.Equal(name, box.Text)
             Next
-            Assert.Contains("h21.example.com", OtherMastersTests.Doing(Sub() Toolbar(domain, "Excel")))
+            ' Its sheet of one column takes its title with no error before it.
+            Dim exported = OtherMastersTests.Doing(Sub() Toolbar(domain, "Excel"))
+            Assert.Contains("h21.example.com", exported)
+            Assert.DoesNotContain(exported, Function(t) t.Contains("Index was outside"))
             ' The same name again is refused.
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
             box.Text = "h21.example.com"
@@ -623,6 +629,8 @@ Public Class AdminUtilitiesTests
             Dim fill = Sub()
                            LoginTests.Answering(Sub() Toolbar(screen, "Add"))
                            Dim firm = CType(Member(screen, "ccboFirmnumber"), DevExpress.XtraEditors.CheckedComboBoxEdit)
+                           ' Shown again for the next account after a save's refresh hid it.
+                           Assert.True(firm.Visible)
                            firm.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem)().Single(Function(i) CStr(i.Value) = "1").Checked = True
                            firm.RefreshEditValue()
                            CType(Member(screen, "ctxtBOID"), Control).Text = "1234567800000001"
@@ -630,6 +638,13 @@ Public Class AdminUtilitiesTests
                            CType(Member(screen, "ntxtPreference"), Control).Text = "1"
                        End Sub
             fill()
+            ' Firm 2, which has no DP, refuses the account, and firm 1 keeps none of it either (its save then is no repeat).
+            Dim firms = CType(Member(screen, "ccboFirmnumber"), DevExpress.XtraEditors.CheckedComboBoxEdit)
+            firms.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem)().Single(Function(i) CStr(i.Value) = "2").Checked = True
+            firms.RefreshEditValue()
+            Assert.Contains("Firm 2 does not exist", AnsweringYes(Sub() Toolbar(screen, "Save")))
+            firms.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem)().Single(Function(i) CStr(i.Value) = "2").Checked = False
+            firms.RefreshEditValue()
             Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
             Dim listed = CType(CType(Member(screen, "grconPledgeDetails"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
             Assert.Equal("H21 PLEDGEE", listed.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BO ID")) = "1234567800000001")("BO Name"))
