@@ -44,6 +44,7 @@ LANGUAGE plpgsql AS $$
 DECLARE n integer;
 BEGIN
   IF p_code IS NULL THEN RETURN '98Error: the code is empty'; END IF;
+  IF upper(p_uact) IN ('I', 'U') AND trim(coalesce(p_desc, '')) = '' THEN RETURN '98Error: the description is empty'; END IF;
   IF upper(p_uact) = 'I' THEN
     EXECUTE format('SELECT count(*) FROM zensatro.%I WHERE %I = $1', p_table, p_codecol) INTO n USING p_code;
     IF n > 0 THEN RETURN '98Error: the code ' || p_code || ' already exists'; END IF;

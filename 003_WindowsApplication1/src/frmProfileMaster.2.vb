@@ -625,11 +625,14 @@ Public Class frmProfileMaster
     Private Sub frmProfileMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             ' KeyPreview is on, so these keys are seen here before the focused control handles
-            ' them. P and N press the navigator's Prev and Next buttons.
-            If e.KeyCode = Keys.P Then
-                DNFillDisplay.Buttons.DoClick(DNFillDisplay.Buttons.Prev)
-            ElseIf e.KeyCode = Keys.N Then
-                DNFillDisplay.Buttons.DoClick(DNFillDisplay.Buttons.Next)
+            ' them. P and N press the navigator's Prev and Next buttons, only outside add and
+            ' edit, so a name typed with a P or an N doesn't show another profile.
+            If mCucat <> "I" And mCucat <> "U" Then
+                If e.KeyCode = Keys.P Then
+                    DNFillDisplay.Buttons.DoClick(DNFillDisplay.Buttons.Prev)
+                ElseIf e.KeyCode = Keys.N Then
+                    DNFillDisplay.Buttons.DoClick(DNFillDisplay.Buttons.Next)
+                End If
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)

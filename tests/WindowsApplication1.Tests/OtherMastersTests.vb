@@ -306,6 +306,44 @@ Public Class OtherMastersTests
         End Try
     End Sub
 
+    ''' <summary>A profile's name typed with an N (or a P) while it is added shows no other profile, whose name the box would take.</summary>
+    <Fact>
+    Public Sub ProfileAddKeepsItsNameWhileItIsTyped()
+        Dim opened = Me.Opened("mnuProfileMaster", "frmProfileMaster")
+        Dim screen = opened.Screen
+        Try
+            For Each profile In {("7", "CAUTIOUS"), ("8", "BALANCED")}
+                Click(screen, "Add")
+                Type(screen, "ctxtProfileCode", profile.Item1)
+                Type(screen, "ctxtProfileName", profile.Item2)
+                Click(screen, "Save")
+            Next
+            Click(screen, "Add")
+            Type(screen, "ctxtProfileName", "CO")
+            ' N pressed in the name box: the screen's key preview sees it before the box does.
+            Dim name As Control = Member(screen, "ctxtProfileName")
+            Dim key = Message.Create(name.Handle, &H100, New IntPtr(Keys.N), IntPtr.Zero)
+            GetType(Control).GetMethod("ProcessKeyMessage", Any).Invoke(name, {key})
+            Assert.Equal("CO", CStr(name.Text))
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>A bill category saved without a name is refused with the save's answer, not the database's not-null error.</summary>
+    <Fact>
+    Public Sub BillCategoryWithoutANameIsRefused()
+        Dim opened = Me.Opened("mnuBillCategoryMaster", "frmBillCategoryMaster")
+        Try
+            Click(opened.Screen, "Add")
+            Type(opened.Screen, "ctxtBillCatCode", "BC9")
+            Assert.Contains("Error: the description is empty", Click(opened.Screen, "Save"))
+            Assert.Equal(0, Rows("select 1 from tblclbillcategory where cbillcode = 'BC9'").Rows.Count)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the reject reason master adds, finds and deletes a reason through the service's host.</summary>
     <Fact>
     Public Sub BranchLoginSavesFindsAndDeletesThroughTheService()
