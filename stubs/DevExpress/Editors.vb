@@ -213,6 +213,7 @@ Namespace DevExpress.XtraEditors
         ''' and the focus goes to that box without checking this one again.</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
             If (Not Enabled AndAlso ContainsFocus) OrElse _leaveCheck IsNot Nothing Then Return
+            If _disabledUnchecked Then Return
             If _checkedLeave Then
                 _checkedLeave = False
                 Return
@@ -254,6 +255,8 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
         Private _checkedLeave As Boolean
+        Private _disabledUnchecked As Boolean
+        Private Shared _lastEntered As BaseEdit
         Private _refused As Boolean
         Private _refusedText As String
         Private Shared _leaveCheck As BaseEdit
@@ -276,6 +279,8 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overrides Sub OnEnter(e As EventArgs)
+            _disabledUnchecked = False
+            _lastEntered = Me
             MyBase.OnEnter(e)
             Item.RaiseEnter(Me, e)
             If Inner IsNot Nothing Then Item.AppearanceFocused.ApplyTo(Inner)
@@ -285,7 +290,7 @@ Namespace DevExpress.XtraEditors
         ''' and puts the focus back on its own box) raises no Leave: Mono raised it, and two empty boxes' checks answered each
         ''' other without end.</summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
-            If _leaving Is Nothing Then
+            If _leaving Is Nothing AndAlso Not _disabledUnchecked Then
                 _leaving = Me
                 Try
                     MyBase.OnLeave(e)
@@ -317,9 +322,15 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
+        ''' <summary>The box entered last, once disabled (itself, not with its form under a message box), runs no leave-check
+        ''' (Leave, Validating) until it is entered again: on Windows the focus that a message box took from it comes back to
+        ''' it and, as it is disabled, goes on to the next control; Mono kept it as the box left last, and ran its check on the
+        ''' next box focused once it was enabled and cleared again (after a save, Add's code box took no typing: the reason
+        ''' master's description "can not be Left Empty", the scheme master's charges "Cannot be Less than Zero").</summary>
         Protected Overrides Sub OnEnabledChanged(e As EventArgs)
             MyBase.OnEnabledChanged(e)
             If Not Enabled AndAlso Inner IsNot Nothing Then Item.AppearanceDisabled.ApplyTo(Inner)
+            If Not Enabled AndAlso _lastEntered Is Me AndAlso Parent IsNot Nothing AndAlso Parent.Enabled Then _disabledUnchecked = True
         End Sub
 
         Private _customDisplayText As CustomDisplayTextEventHandler
