@@ -569,8 +569,9 @@ Public Class LdOtherMastersTests
                 Toolbar(bar, "Add")
                 Member(screen, "chkCboEditFirmNo").EditValue = "1"
                 Member(screen, "ctxtClientCode").Text = "CL01"
-                ' The segment's change lists its exchanges (a query, whose error would show a box).
-                Answering(Sub() Member(screen, "cboEditSegment").Text = "Cash Segment")
+                ' The segment's change lists the firm's exchanges of that segment (the back office's exchange rows).
+                Dim listed = Answering(Sub() Member(screen, "cboEditSegment").Text = "Cash Segment")
+                Assert.True(listed.Count = 0, String.Join(" | ", listed))
                 Dim rows = CType(Member(screen, "beAddRemRow"), DevExpress.XtraEditors.ButtonEdit)
                 For Each selection In {"Trade Date", "Quantity"}
                     Member(screen, "leSelection").EditValue = selection
@@ -589,6 +590,8 @@ Public Class LdOtherMastersTests
                 selections.SetRowCellValue(0, CType(Member(screen, "colCaption"), DevExpress.XtraGrid.Columns.GridColumn), "TRADE DT")
                 saved = Toolbar(bar, "Save", "Yes", "OK")
                 Assert.True(1L = CLng(Scalar("select count(*) from tblfiixls where cclientcode = 'CL01' and cfieldname = 'Trade Date' and cheadervalue = 'TRADE DT'")), String.Join(" | ", saved))
+                ' Browse finds it again for its Delete, as a user does.
+                Toolbar(bar, "Browse", "CL01")
                 Dim deleted = Toolbar(bar, "Delete", "Yes", "OK")
                 Assert.True(0L = CLng(Scalar("select count(*) from tblfiixls where cclientcode = 'CL01'")) AndAlso 1L = CLng(Scalar("select count(*) from tblfiixls")), String.Join(" | ", deleted))
             Finally
