@@ -78,6 +78,7 @@ Namespace DevExpress.XtraEditors
             Controls.Add(c)
             MyBase.TabStop = False
             AddHandler c.KeyDown, Sub(s, e) OnKeyDown(e)
+            AddHandler c.PreviewKeyDown, Sub(s, e) OnPreviewKeyDown(e)
             AddHandler c.KeyPress, Sub(s, e) OnKeyPress(e)
             AddHandler c.KeyUp, Sub(s, e) OnKeyUp(e)
             AddHandler c.Click, Sub(s, e) OnClick(e)

@@ -116,7 +116,10 @@ Namespace DevExpress.XtraGrid.Views.Base
                                               _editedValue = _edited.Value
                                               RaiseEvent ShownEditor(Me, EventArgs.Empty)
                                           End Sub
-            AddHandler Dgv.CellEndEdit, Sub() RaiseEvent HiddenEditor(Me, EventArgs.Empty)
+            AddHandler Dgv.CellEndEdit, Sub(s, e)
+                                            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then TakeLookUpRow(Dgv(e.ColumnIndex, e.RowIndex))
+                                            RaiseEvent HiddenEditor(Me, EventArgs.Empty)
+                                        End Sub
             AddHandler Dgv.CellValidating, AddressOf DgvCellValidating
             AddHandler Dgv.RowValidating, AddressOf DgvRowValidating
             AddHandler Dgv.SelectionChanged, Sub()
@@ -301,6 +304,20 @@ Namespace DevExpress.XtraGrid.Views.Base
             If Not IsBound(c) Then e.Value = GetRowCellValue(e.RowIndex, c)
             e.Value = CellText(e.RowIndex, c, e.Value)
             e.FormattingApplied = True
+        End Sub
+
+        ''' <summary>Text typed in a look-up column's cell that is none of its editor's values picks the first of its rows
+        ''' whose shown text begins with it, and the cell keeps that row's value, as the library's in-place look-up does.</summary>
+        Private Sub TakeLookUpRow(cell As DataGridViewCell)
+            Dim lookup = TryCast(ColumnOf(cell.ColumnIndex)?.ColumnEdit, RepositoryItemLookUpEditBase)
+            Dim typed = Convert.ToString(cell.Value)
+            If lookup Is Nothing OrElse lookup.GetRows() Is Nothing OrElse typed = "" OrElse lookup.GetRowByKeyValue(cell.Value) IsNot Nothing Then Return
+            For Each r In lookup.GetRows()
+                If Convert.ToString(lookup.GetPropertyValue(r, lookup.ShownMember)).StartsWith(typed, StringComparison.CurrentCultureIgnoreCase) Then
+                    cell.Value = lookup.GetPropertyValue(r, lookup.KeyMember)
+                    Return
+                End If
+            Next
         End Sub
 
         Private Function IsBound(c As GridColumn) As Boolean
