@@ -160,7 +160,7 @@ Partial Public Class frmidbiteamleaderdstmast
             lcQuery = lcQuery & " tblIdbiteamleaderdst.cBranchcode as CSBRCODE,tblidbisourcebr.cSbrname as CSBRNAME,"
             lcQuery = lcQuery & " tblIdbiteamleaderdst.cAgentcatg as CAGENTCATGCODE,tblidbiagentcatg.cAgentcatgname as CAGENTCATGNAME, "
             lcQuery = lcQuery & " tblIdbiteamleaderdst.cPan as cPan,tblIdbiteamleaderdst.cAddress1 as cAddress1, "
-            lcQuery = lcQuery & " tblIdbiteamleaderdst.cAddress1 as cAddress2,tblIdbiteamleaderdst.cAddress1 as cAddress3,"
+            lcQuery = lcQuery & " tblIdbiteamleaderdst.cAddress2 as cAddress2,tblIdbiteamleaderdst.cAddress3 as cAddress3,"
             lcQuery = lcQuery & " tblIdbiteamleaderdst.cCity as CCITY,tblIdbiteamleaderdst.cPin as CPIN,"
             lcQuery = lcQuery & " tblIdbiteamleaderdst.cState as CSTATE,tblIdbiteamleaderdst.cCountry as cCountry,"
             lcQuery = lcQuery & " tblIdbiteamleaderdst.cPhonenumber as cPhonenumber,tblIdbiteamleaderdst.cFaxnumber as cFaxnumber,"
