@@ -199,3 +199,12 @@ Partial Public Class frmUtiUserMenuRole
         If pccalledbyverify Then DisplayRecords(pcuserid)
     End Sub
 End Class
+
+Partial Public Class WaitForm
+    ''' <summary>The text under the wait window's picture, which NACH registration's load sets once it has loaded.</summary>
+    Public WriteOnly Property pPicCaption As String
+        Set(ByVal value As String)
+            SetLoadingMsg = value
+        End Set
+    End Property
+End Class
