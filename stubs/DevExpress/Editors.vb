@@ -743,6 +743,13 @@ Namespace DevExpress.XtraEditors
                 End Select
                 Return Nothing
             End Function
+            ''' <summary>Once closed, the popup (each opening makes its own) is disposed on the screen's thread: left to the
+            ''' finalizer, its hosted list's Dispose called Mono's X11 layer from the finalizer's thread and ended the program
+            ''' (NullReferenceException in DestroyOffscreenDrawable) some time after a user had picked from look-up lists.</summary>
+            Protected Overrides Sub OnClosed(e As ToolStripDropDownClosedEventArgs)
+                MyBase.OnClosed(e)
+                If IsHandleCreated Then BeginInvoke(New Action(AddressOf Dispose)) Else Dispose()
+            End Sub
             ''' <summary>Closes as the Escape key does, which also gives the keyboard back (Close alone keeps it under Mono).</summary>
             Public Sub Dismiss()
                 If Not ProcessDialogKey(Keys.Escape) OrElse Visible Then Close()
