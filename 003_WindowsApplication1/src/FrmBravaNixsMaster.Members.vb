@@ -81,6 +81,9 @@ Partial Public Class FrmBravaNixsMaster
         If moAllFirm Is Nothing Then moAllFirm = New DataTable
         moDTFirmNumber = New DataTable
         moDTFirmNumber.Columns.Add("Select", GetType(Decimal))
+        ' The Select column holds 1 for a ticked firm, 0 for the others, as the firm grid's other versions set its check editor.
+        RepositoryItemCheckEdit1.ValueChecked = 1D
+        RepositoryItemCheckEdit1.ValueUnchecked = 0D
         moDTFirmNumber.Columns.Add("Firm", GetType(String))
         moDTFirmNumber.Columns.Add("FirmNumber", GetType(String))
         For Each loFirm As DataRow In moAllFirm.Rows

@@ -387,7 +387,10 @@ Public Class OtherMastersTests
             CType(Member(screen, "DtContractExpiry"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2027, 1, 28)
             CType(Member(screen, "LeCashSearchCode"), DevExpress.XtraEditors.LookUpEdit).EditValue = "RELIANCE"
             CType(Member(screen, "LeInstrumentType"), DevExpress.XtraEditors.LookUpEdit).EditValue = "FUTIDX"
-            CType(Member(screen, "GrVwFirmNumber"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "Select", 1D)
+            ' The user ticks the first firm, and ticks and unticks the second, with Space on their Select cells.
+            Dim firms = CType(Member(screen, "GrVwFirmNumber"), DevExpress.XtraGrid.Views.Grid.GridView)
+            OnCell(firms, 0, "Select", Nothing, Keys.Space)
+            OnCell(firms, 1, "Select", Nothing, Keys.Space, Keys.Space)
             Assert.Equal({"Do you want to save this Record ?", "Record Saved Successfully"}, Click(screen, "Save"))
             Dim stored = Rows("select firmnumber, multiplier, instrutyp, ccashsearchcode, expirydate from company where oowncode = 'NIFTYFUT' and category = 'FUTOPT    '")
             Assert.Equal(1, stored.Rows.Count)
