@@ -193,9 +193,14 @@ Namespace DevExpress.XtraGrid
         ' Raised for each key pressed in the grid's view (its DataGridView).
         Public Event ProcessGridKey As KeyEventHandler
 
+        ' A click or double click in the view is the grid control's too, as in the library, whose view is drawn by the
+        ' control itself (the masters show the clicked row's record on the control's Click, the e-mail report opens a mail
+        ' on its DoubleClick).
         Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             AddHandler e.Control.KeyDown, Sub(s, k) RaiseEvent ProcessGridKey(Me, k)
+            AddHandler e.Control.Click, Sub(s, a) OnClick(a)
+            AddHandler e.Control.DoubleClick, Sub(s, a) OnDoubleClick(a)
         End Sub
 
         ''' <summary>Raised once the grid's window is created, as the grid finishes loading.</summary>

@@ -86,7 +86,9 @@ Public Class EmailEntryTests
             Assert.Empty(OtherMastersTests.Press(screen, "cmdRefresh"))
             Assert.Equal({"EML4"}, Listed(screen))
             Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.GridControl)(screen, "grConEmailRecord")
-            Dim doubleClick = Function() OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(grid, {EventArgs.Empty}))
+            ' The user double-clicks the list (the grid's view), which the grid control raises as its own DoubleClick.
+            Dim list = grid.Controls.OfType(Of DataGridView)().First()
+            Dim doubleClick = Function() OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(list, {EventArgs.Empty}))
             If IO.File.Exists(file) Then IO.File.Delete(file)
             Assert.Equal({"File not found"}, doubleClick())
 
