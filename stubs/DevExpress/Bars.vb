@@ -924,7 +924,8 @@ Namespace DevExpress.XtraBars
                 If ends.Count = 0 Then Continue For
                 ' A control that begins before the bar's first item ends (the address change's client group, placed
                 ' just below the bar's designed height) lies under the bar's row, which Mono's taller strip reaches.
-                Dim over = dock.Parent.Controls.Cast(Of Control)().Where(Function(c) c.Dock = DockStyle.None AndAlso c.Visible AndAlso c.Left >= ends.Min() AndAlso c.Bounds.IntersectsWith(dock.Bounds)).ToList()
+                Dim firstEnd = ends.Min()
+                Dim over = dock.Parent.Controls.Cast(Of Control)().Where(Function(c) c.Dock = DockStyle.None AndAlso c.Visible AndAlso c.Left >= firstEnd AndAlso c.Bounds.IntersectsWith(dock.Bounds)).ToList()
                 If over.Count = 0 Then
                     For Each strip In strips.Where(Function(t) t.Visible)
                         WrapPastEdge(strip, dock.Parent.ClientSize.Width - dock.Left)

@@ -213,8 +213,7 @@ Namespace DevExpress.XtraEditors
         ''' blank" does, or the next, as "go on to the courier" does) ends the move there: the move that raised it is dropped,
         ''' and the focus goes to that box without checking this one again. A hidden box is not checked either (HiddenByItself).</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            If (Not Enabled AndAlso ContainsFocus) OrElse HiddenByItself OrElse _leaveCheck IsNot Nothing Then Return
-            If _disabledUnchecked Then Return
+            If (Not Enabled AndAlso ContainsFocus) OrElse HiddenByItself OrElse _disabledUnchecked OrElse _leaveCheck IsNot Nothing Then Return
             If _checkedLeave Then
                 _checkedLeave = False
                 Return

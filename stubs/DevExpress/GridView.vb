@@ -108,9 +108,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                                                  ' the view's own, which GetRowCellValue reads.
                                                  Dim c = ColumnOf(e.ColumnIndex)
                                                  If c IsNot Nothing AndAlso FieldType(c.FieldName) Is Nothing AndAlso TypeOf GetRow(e.RowIndex) Is DataRowView Then
-                                                     Dim key = RowKey(GetRow(e.RowIndex))
-                                                     If Not _unbound.ContainsKey(key) Then _unbound(key) = New Dictionary(Of String, Object)
-                                                     _unbound(key)(c.FieldName) = If(TypeOf cell Is GridCheckCell, DirectCast(cell, GridCheckCell).FieldValue(e.RowIndex), cell.Value)
+                                                     KeepUnbound(GetRow(e.RowIndex), c.FieldName, If(TypeOf cell Is GridCheckCell, DirectCast(cell, GridCheckCell).FieldValue(e.RowIndex), cell.Value))
                                                  End If
                                                  OnCellValueChanged(e.RowIndex, ColumnOf(e.ColumnIndex), If(TypeOf cell Is GridCheckCell, GetRowCellValue(e.RowIndex, ColumnOf(e.ColumnIndex)), cell.Value))
                                              End Sub
@@ -585,12 +583,17 @@ Namespace DevExpress.XtraGrid.Views.Base
             If FieldType(field) IsNot Nothing Then
                 ListSource.SetValue(r, field, value)
             Else
-                Dim key = RowKey(r)
-                If Not _unbound.ContainsKey(key) Then _unbound(key) = New Dictionary(Of String, Object)
-                _unbound(key)(field) = value
+                KeepUnbound(r, field, value)
             End If
             If Dgv IsNot Nothing AndAlso rowHandle < Dgv.Rows.Count Then Dgv.InvalidateRow(rowHandle)
             OnCellValueChanged(rowHandle, c, value)
+        End Sub
+
+        ''' <summary>Keeps a row's value of a column with no field in the data, where GetRowCellValue reads it.</summary>
+        Private Sub KeepUnbound(r As Object, field As String, value As Object)
+            Dim key = RowKey(r)
+            If Not _unbound.ContainsKey(key) Then _unbound(key) = New Dictionary(Of String, Object)
+            _unbound(key)(field) = value
         End Sub
 
         Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
