@@ -401,7 +401,7 @@ $$;
 
 -- The product and the proof that the sub-product and CM document screens offer in their look-ups.
 INSERT INTO zensatro.tblproduct (cproductcode, cproductname) VALUES ('CASH', 'Cash Market');
-INSERT INTO zensatro.tblcmproof (cproofid, cproofdesc, cdocdatetype, ckracategory) VALUES ('POI', 'Proof of Identity', 'D', 'A');
+INSERT INTO zensatro.tblcmproof (cproofid, cproofdesc, cdocdatetype, ckracategory) VALUES ('POI', 'Proof of Identity', 'D', 'B');
 
 -- The CDSL back office's company row (dpCdsl.tblCompanymaster@cmcdsllink) whose DP id Profile Setting reads after a save.
 CREATE SCHEMA IF NOT EXISTS dpcdsl;

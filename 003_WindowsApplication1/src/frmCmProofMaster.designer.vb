@@ -180,7 +180,7 @@ Partial Class frmCmProofMaster
         Me.cmbKRAEntity.MenuManager = Me.brMainMenu
         Me.cmbKRAEntity.Name = "cmbKRAEntity"
         Me.cmbKRAEntity.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.cmbKRAEntity.Properties.Items.AddRange(New Object() {"All", "KRA Only", "Non KRA Ent"})
+        Me.cmbKRAEntity.Properties.Items.AddRange(New Object() {"Individual", "Non-Individual", "Both"})
         Me.cmbKRAEntity.Size = New System.Drawing.Size(144, 22)
         Me.cmbKRAEntity.StyleController = Me.stccTextController
         Me.cmbKRAEntity.TabIndex = 22

@@ -207,7 +207,7 @@ Public Class OtherMastersTests
     <InlineData("mnuISICmaster", "frmISICmaster", "ctxtisiclocalcode", "ctxtisiclocalDesc", "tblccmclisicmast", "clocalisiccode", "clocalisicdesc", "0111", "0112", "Growing of cereals", "Growing of rice", "Growing of wheat")>
     <InlineData("mnujrgschmmaster", "frmVELNEDEXSchemeMaster", "ctxtSchemeCode", "ntxtSchemeCharges", "tblvelnedexscheme", "cscheme", "nschemecharges", "SILVER", "GOLD", "250", "500", "300")>
     <InlineData("mnuAccCategoryMaster", "frmAccCategoryMaster", "ctxtCategoryCode", "ctxtCategoryDesc", "tblclacccategory", "ccategorycode", "ccategorydesc", "LOW", "HIGH", "Low risk", "High risk", "Low risk clients")>
-    <InlineData("mnudocproofmaster", "frmCmProofMaster", "ctxtGroupcode", "ctxtGroupDescription", "tblcmproof", "cproofid", "cproofdesc", "ID", "ADDR", "Identity proof", "Address proof", "Proof of identity", "leDocumentDate=O;cmbKRAEntity=All")>
+    <InlineData("mnudocproofmaster", "frmCmProofMaster", "ctxtGroupcode", "ctxtGroupDescription", "tblcmproof", "cproofid", "cproofdesc", "ID", "ADDR", "Identity proof", "Address proof", "Proof of identity", "leDocumentDate=O;cmbKRAEntity=Both")>
     <InlineData("mnuEmployee", "frmEmployee", "ctxtEmployeecode", "ctxtEmployeename", "tblempmaster", "cempcode", "cempname", "E001", "E002", "Asha Rao", "Ravi Iyer", "Asha R Rao")>
     <InlineData("mIntroducer", "frmIntroducerInfo", "ctxtIntroducerCode", "ctxtIntroducerName", "tblintroducer", "cintroducercode", "cintroducername", "IN1", "IN2", "Mehta Associates", "Shah Brothers", "Mehta and Associates")>
     <InlineData("mnuproductmast", "FrmProductMaster", "ctxtProductcode", "ctxtProductName", "tblproduct", "cproductcode", "cproductname", "EQ", "MF", "Equity", "Funds", "Equities")>
@@ -261,6 +261,30 @@ Public Class OtherMastersTests
             Click(screen, "Browse", pick:=second)
             Click(screen, "Delete")
             Assert.Equal(0, Rows($"select 1 from {table} where {codeColumn} = '{second}'").Rows.Count)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>The CM proof master shows a proof's KRA entity, found again after another's, and its Edit saves that one.</summary>
+    <Fact>
+    Public Sub CmProofEditKeepsTheKraEntityShown()
+        Dim opened = Me.Opened("mnudocproofmaster", "frmCmProofMaster")
+        Dim screen = opened.Screen
+        Try
+            For Each proof In {("PKN", "Non-Individual"), ("PKB", "Both")}
+                Click(screen, "Add")
+                Type(screen, "ctxtGroupcode", proof.Item1)
+                Type(screen, "ctxtGroupDescription", "Proof" & proof.Item1)
+                CType(Member(screen, "leDocumentDate"), DevExpress.XtraEditors.BaseEdit).EditValue = "D"
+                CType(Member(screen, "cmbKRAEntity"), DevExpress.XtraEditors.BaseEdit).EditValue = proof.Item2
+                Click(screen, "Save")
+            Next
+            Click(screen, "Browse", pick:="PKN")
+            Assert.Equal("Non-Individual", CStr(Member(screen, "cmbKRAEntity").Text))
+            Click(screen, "Edit")
+            Click(screen, "Save")
+            Assert.Equal("N", CStr(Rows("select ckracategory from tblcmproof where cproofid = 'PKN'").Rows(0)(0)))
         Finally
             Leave(opened)
         End Try
