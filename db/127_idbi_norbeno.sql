@@ -322,11 +322,13 @@ BEGIN
           trim(icbankbranchname), trim(icbankaccountno), trim(icbankmicrcode), trim(icemployee)]);
 END $$;
 
--- A franchisee and a team leader agent for the dealer master's look-ups.
+-- A franchisee and a team leader agent for the dealer master's look-ups (the agent of an agent category, on which the team
+-- leader agent master's export joins).
 INSERT INTO zensatro.tblidbifranchisee (cfranchiseecode, cfranchiseename, cbranchcode, cregioncode)
 VALUES ('FRS', 'SARDESAI', 'SBR', 'WR');
-INSERT INTO zensatro.tblidbiteamleaderagent (cteamleaderagentcode, cteamleaderagentname, cbranchcode, cregioncode, ccitycode)
-VALUES ('TLA', 'ALMEIDA', 'SBR', 'WR', 'PNJ');
+INSERT INTO zensatro.tblidbiteamleaderagent (cteamleaderagentcode, cteamleaderagentname, cbranchcode, cregioncode, ccitycode,
+    cagentcatg)
+VALUES ('TLA', 'ALMEIDA', 'SBR', 'WR', 'PNJ', 'RET');
 
 CREATE TABLE zensatro.tblidbidsa (
   cdsacode varchar(10) PRIMARY KEY,
