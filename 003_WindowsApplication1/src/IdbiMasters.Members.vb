@@ -972,16 +972,26 @@ Partial Public Class frmidbisourcebkbrmast
             moLdcommFunc.LD_EnableChange(Me, True)
             ctxtSbkbrCode.Enabled = mCucat = "I"
         Else
-            mCucat = "X"
-            moLdcommFunc.LD_ClearControls(Me)
-            moLdcommFunc.LD_EnableChange(Me, False)
-            For Each loItem As Object In brMainMenu.Items
-                loItem.enabled = loItem.name <> "Save"
-            Next
-            FillDNFillDisplay()
-            If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0)(0).ToString)
-            DNFillDisplay.Enabled = True
+            OnCancel()
         End If
+    End Sub
+
+    ''' <summary>Drops the entry and shows the first branch again.</summary>
+    Private Sub OnCancel()
+        mCucat = "X"
+        moLdcommFunc.LD_ClearControls(Me)
+        moLdcommFunc.LD_EnableChange(Me, False)
+        For Each loItem As Object In brMainMenu.Items
+            loItem.enabled = loItem.name <> "Save"
+        Next
+        FillDNFillDisplay()
+        If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0)(0).ToString)
+        DNFillDisplay.Enabled = True
+    End Sub
+
+    ''' <summary>Escape drops an entry being added or changed, as the screen's own piece (.2.vb) clears the form on it.</summary>
+    Private Sub frmidbisourcebkbrmast_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
+        If e.KeyChar = Chr(Keys.Escape) AndAlso (mCucat = "I" Or mCucat = "U") Then OnCancel()
     End Sub
 
     Private Sub OnDelete()

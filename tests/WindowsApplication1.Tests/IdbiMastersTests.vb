@@ -138,6 +138,25 @@ Public Class IdbiMastersTests
         End Try
     End Sub
 
+    ''' <summary>Escape in the source bank branch master's Add drops the entry typed: its fields close and the first branch shows.</summary>
+    <Fact>
+    Public Sub SourceBankBranchEscapeDropsAnEntry()
+        Dim opened = OtherMastersTests.Opened("mnuidbisourcebankbranch", "frmidbisourcebkbrmast")
+        Dim screen = opened.Screen
+        Dim code = CType(OtherMastersTests.Member(screen, "ctxtSbkbrCode"), Control)
+        Try
+            OtherMastersTests.Click(screen, "Add")
+            OtherMastersTests.Type(screen, "ctxtSbkbrCode", "ESC1")
+            ' Escape typed in the code box: the screen's key preview sees it before the box does.
+            Dim escape = Message.Create(code.Handle, &H102, New IntPtr(27), IntPtr.Zero)
+            Assert.Empty(OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(code, {escape})))
+            Assert.False(code.Enabled)
+            Assert.NotEqual("ESC1", code.Text)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the state master adds, finds and deletes a state through the service's host.</summary>
     <Fact>
     Public Sub BranchLoginSavesFindsAndDeletesThroughTheService()
