@@ -266,6 +266,30 @@ Public Class OtherMastersTests
         End Try
     End Sub
 
+    ''' <summary>A click on an employee's row in the list shows that employee, whom Delete then removes.</summary>
+    <Fact>
+    Public Sub EmployeeRowClickShowsThatEmployeeForDelete()
+        Dim opened = Me.Opened("mnuEmployee", "frmEmployee")
+        Dim screen = opened.Screen
+        Try
+            For Each employee In {("E901", "Meena"), ("E902", "Kavita")}
+                Click(screen, "Add")
+                Type(screen, "ctxtEmployeecode", employee.Item1)
+                Type(screen, "ctxtEmployeename", employee.Item2)
+                Click(screen, "Save")
+            Next
+            ' The user clicks E901's row in the list (the grid's view), which the grid control raises as its own Click.
+            Dim list = Member(Of DevExpress.XtraGrid.GridControl)(screen, "grEmployeeDetails").Controls.OfType(Of DataGridView)().First()
+            list.CurrentCell = list.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "E901").Cells(0)
+            Assert.Empty(Doing(Sub() GetType(Control).GetMethod("OnClick", Any).Invoke(list, {EventArgs.Empty})))
+            Assert.Equal("E901", CStr(Member(screen, "ctxtEmployeecode").Text))
+            Click(screen, "Delete")
+            Assert.Equal({"E902"}, Rows("select cempcode from tblempmaster where cempcode in ('E901', 'E902')").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>The CM proof master shows a proof's KRA entity, found again after another's, and its Edit saves that one.</summary>
     <Fact>
     Public Sub CmProofEditKeepsTheKraEntityShown()
