@@ -341,6 +341,28 @@ Public Class ClientBrokerageTests
         End Using
     End Sub
 
+    ''' <summary>On a Branch login the brokerage reduction finds a client of the operator's branch through the service's host.</summary>
+    <Fact>
+    Public Sub BrokerageReductionFindsAClientOnABranchLogin()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuBrokerageRedem", "FrmBrokerageRedem", branch:=True)
+                Dim ucc = Field(Of DevExpress.XtraEditors.TextEdit)(opened.Screen, "cTxtUccCode")
+                Dim shown = OtherMastersTests.Doing(Sub()
+                                                        ucc.Text = "UCC2401"
+                                                        Raise(ucc, "OnValidated", EventArgs.Empty)
+                                                    End Sub)
+                Assert.Equal("MEERA KULKARNI", Field(Of DevExpress.XtraEditors.TextEdit)(opened.Screen, "cTxtClientName").Text)
+                Assert.DoesNotContain("Client Does not Exist", shown)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>Brokerage slab verify lists the codes of the chosen brokerage type that wait for verification.</summary>
     <Fact>
     Public Sub BrokerageSlabVerifyListsWaitingCodes()
