@@ -1258,8 +1258,13 @@ Public Class CCMConnection
 
                         ' In modes 1 to 3 the first parameter in p_Parameter must be the status
                         ' output. A status shorter than two characters throws and goes to the
-                        ' Catch.
+                        ' Catch. The client's procedures answer 99, 97, 96 or 95 on success, on
+                        ' which its HO path commits and reads the tables too.
                         If .Parameters(0).Value.ToString().Substring(0, 2) = "OK" Or _
+                            .Parameters(0).Value.ToString().Substring(0, 2) = "99" Or _
+                            .Parameters(0).Value.ToString().Substring(0, 2) = "97" Or _
+                            .Parameters(0).Value.ToString().Substring(0, 2) = "96" Or _
+                            .Parameters(0).Value.ToString().Substring(0, 2) = "95" Or _
                             .Parameters(0).Value.ToString().Substring(0, 2) = "VL" Or _
                             .Parameters(0).Value.ToString().Substring(0, 2) = "FL" Or _
                             .Parameters(0).Value.ToString().Substring(0, 2) = "OE" Then

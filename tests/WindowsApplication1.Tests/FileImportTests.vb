@@ -143,6 +143,36 @@ Public Class FileImportTests
     End Sub
 
     ''' <summary>
+    ''' On a Branch login Import CKYC Data keeps the numbers through the service as on an HO login: the service's data
+    ''' access commits the procedure's success (99) and hands back its import log, with the counts.
+    ''' </summary>
+    <Fact>
+    Public Sub CkycImportKeepsTheNumbersOnABranchLogin()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "ckycbranch1465.csv")
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuimpckycdata", "frmImportCkycData", branch:=True)
+                Dim screen = opened.Screen
+                Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "cmbHolder").Text = "1"
+                IO.File.WriteAllLines(file, {"Back Office Code,CKYC Number", "BO1465,52000000014652", "BO1499,52000000014990"})
+                OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdFile").PerformClick(), file:=file)
+                Dim shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdImport").PerformClick())
+                Assert.Equal({"Do You Want To Import", "CKYC Data Imported"}, shown)
+                Assert.Equal("1", Field(Of DevExpress.XtraEditors.LabelControl)(screen, "lblTSRecno").Text)
+                Dim log = CType(Field(Of DevExpress.XtraGrid.GridControl)(screen, "grConMain").DataSource, DataTable)
+                Assert.Equal({"Success:BO1465", "Failure:BO1499"}, log.Rows.Cast(Of DataRow)().Select(Function(r) r("Status") & ":" & r("Back Office Code")).ToArray())
+                Assert.Equal("52000000014652", OtherMastersTests.Rows("select cckycno from tblccmkracldetails where ncommonclientnumber = 1465 and nholder = 1").Rows(0)(0))
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+                IO.File.Delete(file)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Import UN sanctioned list: the file picked (the UN consolidated list's XML) goes by FTP, Import reads it
     ''' (PK_DebarredXmlImport.SP_ReadXML) and lists the firm's clients whose name it lists; the Details tab logs the file.
     ''' </summary>
