@@ -47,7 +47,8 @@ Public Class frmQuickSearch
     Private Sub ctxtSearch_TextChanged(sender As Object, e As EventArgs) Handles ctxtSearch.TextChanged
         Dim lcError As String = ""
         Dim lcText As String = ctxtSearch.Text.Trim.ToUpper
-        If moClients Is Nothing Then moClients = LD_DataTable("Select cclientcode, cclientname, ncommonclientnumber From tblclmast Order by cclientcode", gcUserId, gcUserPass, gcDataString(0), lcError)
+        ' A Branch login lists the clients of the user's branches, as the screens it hands a client to read them.
+        If moClients Is Nothing Then moClients = LD_DataTable("Select cclientcode, cclientname, ncommonclientnumber From tblclmast Where 1 = 1" & If(gLoginType = LoginType.Branch, Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE"), "") & " Order by cclientcode", gcUserId, gcUserPass, gcDataString(0), lcError)
         Dim loFound As DataTable = moClients.Clone
         For Each loRow As DataRow In moClients.Rows
             If loRow("cclientcode").ToString.ToUpper.Contains(lcText) OrElse loRow("cclientname").ToString.ToUpper.Contains(lcText) Then loFound.ImportRow(loRow)

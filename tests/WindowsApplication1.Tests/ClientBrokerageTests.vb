@@ -187,6 +187,36 @@ Public Class ClientBrokerageTests
     End Sub
 
     ''' <summary>
+    ''' On a Branch login the fees modification's quick search (F10) lists the clients of the user's branches (HO's
+    ''' CB2401-CB2403, not CB2406, which has no branch), as the screen reads them, and the one picked is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientFeesQuickSearchListsTheBranchsClientsOnABranchLogin()
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuClientFeesMidification", "FrmClientFeesModification", branch:=True)
+                Dim screen = opened.Screen
+                LoginTests.Answering(Sub() screen.GetType().GetMethod("OnKeyDown", flags).Invoke(screen, {New KeyEventArgs(Keys.F10)}))
+                Dim search = Application.OpenForms.OfType(Of WindowsApplication1.frmQuickSearch)().Single()
+                Dim grid = CType(search.GetType().GetProperty("grdClients", flags).GetValue(search), DataGridView)
+                CType(search.GetType().GetProperty("ctxtSearch", flags).GetValue(search), Control).Text = "CB24"
+                Assert.Equal({"CB2401", "CB2402", "CB2403"}, grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("cclientcode").Value)).ToArray())
+                grid.CurrentCell = grid.Rows(0).Cells(0)
+                Assert.Empty(LoginTests.Answering(Sub() search.GetType().GetMethod("PickClient", flags).Invoke(search, Nothing)))
+                Assert.Equal("CB2401", Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtClientCode").Text)
+                Assert.Equal(1, Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCDSLFeesDetails").RowCount)
+            Finally
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                For Each search In Application.OpenForms.OfType(Of WindowsApplication1.frmQuickSearch)().ToList() : search.Close() : Next
+                If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Modified brokerage client verification lists the clients whose brokerage master waits for verification, and the
     ''' transmission those verified, for the dates chosen (today), after Refresh.
     ''' </summary>
