@@ -89,7 +89,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If Dgv IsNot Nothing Then Return
             Dgv = New ViewDataGrid With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .AllowUserToAddRows = False,
                 .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .BackgroundColor = SystemColors.Window,
-                .KeyHandler = AddressOf RaiseKeyDown, .NewItemHandler = AddressOf AddNewItemRow}
+                .KeyHandler = AddressOf RaiseKeyDown, .NewItemHandler = AddressOf AddNewItemRow, .ListHandler = AddressOf ShowCellList}
             grid.Controls.Add(Dgv)
             AddHandler Dgv.CurrentCellChanged, AddressOf DgvCurrentCellChanged
             AddHandler Dgv.CellFormatting, AddressOf DgvCellFormatting
@@ -126,6 +126,13 @@ Namespace DevExpress.XtraGrid.Views.Base
                                             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then TakeLookUpRow(Dgv(e.ColumnIndex, e.RowIndex))
                                             RaiseEvent HiddenEditor(Me, EventArgs.Empty)
                                         End Sub
+            ' The keys typed in a cell's editor are its column editor's KeyDown and KeyPress too (the scrip code's F2 list).
+            AddHandler Dgv.EditingControlShowing, Sub(s, e)
+                                                      RemoveHandler e.Control.KeyDown, AddressOf EditorKeyDown
+                                                      RemoveHandler e.Control.KeyPress, AddressOf EditorKeyPress
+                                                      AddHandler e.Control.KeyDown, AddressOf EditorKeyDown
+                                                      AddHandler e.Control.KeyPress, AddressOf EditorKeyPress
+                                                  End Sub
             AddHandler Dgv.CellValidating, AddressOf DgvCellValidating
             AddHandler Dgv.RowValidating, AddressOf DgvRowValidating
             AddHandler Dgv.SelectionChanged, Sub()
@@ -157,6 +164,11 @@ Namespace DevExpress.XtraGrid.Views.Base
                                                Dim cell = Dgv.CurrentCell
                                                If e.Button = MouseButtons.Left AndAlso cell IsNot Nothing AndAlso cell.RowIndex = e.RowIndex AndAlso cell.ColumnIndex = e.ColumnIndex AndAlso
                                                    Not cell.ReadOnly AndAlso Not Dgv.IsCurrentCellInEditMode AndAlso Not TypeOf cell Is DataGridViewCheckBoxCell Then Dgv.BeginEdit(True)
+                                               ' A list editor's cell opens its list on a click at its right end (its drop button), or
+                                               ' anywhere on it where the editor hides or locks its text.
+                                               Dim popup = TryCast(ColumnOf(e.ColumnIndex)?.ColumnEdit, RepositoryItemPopupBase)
+                                               If e.Button = MouseButtons.Left AndAlso popup IsNot Nothing AndAlso cell IsNot Nothing AndAlso cell.RowIndex = e.RowIndex AndAlso cell.ColumnIndex = e.ColumnIndex AndAlso
+                                                   (popup.TextEditStyle <> TextEditStyles.Standard OrElse e.X >= cell.Size.Width - 18) Then ShowCellList()
                                            End Sub
             OnDataSourceChanged()
         End Sub
@@ -325,6 +337,59 @@ Namespace DevExpress.XtraGrid.Views.Base
                 End If
             Next
         End Sub
+
+        Private Sub EditorKeyDown(sender As Object, e As KeyEventArgs)
+            If Dgv?.CurrentCell IsNot Nothing Then ColumnOf(Dgv.CurrentCell.ColumnIndex)?.ColumnEdit?.RaiseKeyDown(sender, e)
+        End Sub
+
+        Private Sub EditorKeyPress(sender As Object, e As KeyPressEventArgs)
+            If Dgv?.CurrentCell IsNot Nothing Then ColumnOf(Dgv.CurrentCell.ColumnIndex)?.ColumnEdit?.RaiseKeyPress(sender, e)
+        End Sub
+
+        ''' <summary>Opens the list of the focused cell's look-up or combo editor under the cell, as the library's in-place editor
+        ''' does: the look-up's rows (its columns, else its display member) or the combo's items. A row picked with a click or
+        ''' Enter is the user's edit of the cell: its value (the look-up's ValueMember, the item's value) is the cell's.</summary>
+        Private Function ShowCellList() As Boolean
+            Dim cell = Dgv?.CurrentCell
+            Dim c = If(cell Is Nothing, Nothing, ColumnOf(cell.ColumnIndex))
+            If c Is Nothing OrElse Not CanEdit(c) Then Return False
+            Dim values As New List(Of Object), shown As New List(Of Object()), fields As List(Of Tuple(Of String, String))
+            Dim lookup = TryCast(c.ColumnEdit, RepositoryItemLookUpEditBase), combo = TryCast(c.ColumnEdit, RepositoryItemComboBox)
+            If lookup IsNot Nothing AndAlso lookup.GetRows() IsNot Nothing Then
+                Dim named As IEnumerable(Of Tuple(Of String, String)) = Nothing
+                If TypeOf lookup Is RepositoryItemLookUpEdit Then named = DirectCast(lookup, RepositoryItemLookUpEdit).Columns.Where(Function(x) x.Visible).Select(Function(x) Tuple.Create(x.FieldName, x.Caption))
+                If TypeOf lookup Is RepositoryItemGridLookUpEditBase Then named = DirectCast(lookup, RepositoryItemGridLookUpEditBase).View.Columns.Where(Function(x) x.Visible).OrderBy(Function(x) x.VisibleIndex).Select(Function(x) Tuple.Create(x.FieldName, x.GetCaption))
+                fields = If(named?.ToList(), New List(Of Tuple(Of String, String)))
+                If fields.Count = 0 Then fields.Add(Tuple.Create(lookup.ShownMember, lookup.ShownMember))
+                For Each r In lookup.GetRows()
+                    values.Add(lookup.GetPropertyValue(r, lookup.KeyMember))
+                    shown.Add(fields.Select(Function(f) lookup.GetPropertyValue(r, f.Item1)).ToArray())
+                Next
+            ElseIf combo IsNot Nothing Then
+                fields = New List(Of Tuple(Of String, String)) From {Tuple.Create("", c.GetCaption)}
+                For Each it In combo.Items
+                    values.Add(If(TypeOf it Is ImageComboBoxItem, DirectCast(it, ImageComboBoxItem).Value, it))
+                    shown.Add({Convert.ToString(it)})
+                Next
+            Else
+                Return False
+            End If
+            Dim rowIndex = cell.RowIndex, at = Dgv.GetCellDisplayRectangle(cell.ColumnIndex, rowIndex, False)
+            Dim current = values.FindIndex(Function(v) ListSource.SameValue(v, GetRowCellValue(rowIndex, c)))
+            Dim list As New GridCellList(fields.Select(Function(f) f.Item2).ToList(), shown, Math.Max(at.Width, 110 * fields.Count), current,
+                Sub(i)
+                    ' The grid takes the focus from the cell's editor before it closes (Mono gives a closed editor's focus to
+                    ' the form's first box, whose Validating then ran at the next click), and the row keeps the value posted.
+                    If Dgv.IsCurrentCellInEditMode Then Dgv.Focus() : Dgv.CancelEdit() : Dgv.EndEdit()
+                    SetRowCellValue(rowIndex, c, values(i))
+                    TryCast(GetRow(rowIndex), IEditableObject)?.EndEdit()
+                End Sub)
+            Dim grid = DirectCast(Dgv, ViewDataGrid)
+            grid.OpenList?.Close()
+            grid.OpenList = list
+            list.ShowUnder(Dgv, at)
+            Return True
+        End Function
 
         Private Function IsBound(c As GridColumn) As Boolean
             Return FieldType(c.FieldName) IsNot Nothing
@@ -1347,6 +1412,26 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Inherits DataGridView
         Friend KeyHandler As Action(Of KeyEventArgs)
         Friend NewItemHandler As Func(Of Boolean)
+        Friend ListHandler As Func(Of Boolean)
+        Friend OpenList As GridCellList
+
+        ''' <summary>F4 and Alt+Down open the list of a look-up or combo cell, in its editor or not; while it is open, its keys go to it.</summary>
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+            If OpenList IsNot Nothing AndAlso OpenList.Parent IsNot Nothing AndAlso OpenList.TakeKey(keyData) Then Return True
+            If (keyData = Keys.F4 OrElse keyData = (Keys.Alt Or Keys.Down)) AndAlso ListHandler IsNot Nothing AndAlso ListHandler() Then Return True
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
+
+        ''' <summary>The open list closes as the grid's cell changes or the grid is left.</summary>
+        Protected Overrides Sub OnCurrentCellChanged(e As EventArgs)
+            OpenList?.Close()
+            MyBase.OnCurrentCellChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            OpenList?.Close()
+            MyBase.OnLeave(e)
+        End Sub
 
         ''' <summary>Tab and Escape pressed on the grid come here, not to KeyDown.</summary>
         Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
@@ -1379,6 +1464,69 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ElseIf CurrentCell IsNot Nothing AndAlso Not CurrentCell.ReadOnly Then
                 BeginEdit(True)
             End If
+            Return True
+        End Function
+    End Class
+
+    ''' <summary>The drop-down list of a grid cell's look-up or combo editor, laid on its form under the cell: a click or Enter
+    ''' picks a row, Up and Down move, Escape closes it. It takes no focus (the cell's editor keeps it, and the grid hands it
+    ''' those keys), as a window of its own gave the focus back to another editor as it closed, under Mono.</summary>
+    Friend Class GridCellList
+        Inherits DataGridView
+        Private ReadOnly _pick As Action(Of Integer)
+
+        Public Sub New(headers As List(Of String), rows As List(Of Object()), width As Integer, current As Integer, pick As Action(Of Integer))
+            SetStyle(ControlStyles.Selectable, False)
+            _pick = pick
+            [ReadOnly] = True : AllowUserToAddRows = False : RowHeadersVisible = False : MultiSelect = False : TabStop = False
+            SelectionMode = DataGridViewSelectionMode.FullRowSelect
+            For Each h In headers
+                Columns.Add(New DataGridViewTextBoxColumn With {.HeaderText = h, .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill})
+            Next
+            For Each r In rows
+                Me.Rows.Add(r)
+            Next
+            Size = New Size(width, 22 * (Math.Min(Math.Max(rows.Count, 1), 7) + 1) + 4)
+            If current >= 0 Then CurrentCell = Me.Rows(current).Cells(0)
+            AddHandler CellClick, Sub(s, e) If e.RowIndex >= 0 Then Take(e.RowIndex)
+        End Sub
+
+        ''' <summary>Lays the list on the grid's form under <paramref name="cell"/> (above it where the form ends first).</summary>
+        Friend Sub ShowUnder(grid As DataGridView, cell As Rectangle)
+            Dim host = grid.FindForm()
+            If host Is Nothing Then Return
+            Dim at = host.PointToClient(grid.PointToScreen(New Point(cell.Left, cell.Bottom)))
+            If at.Y + Height > host.ClientSize.Height Then at.Y = Math.Max(0, at.Y - cell.Height - Height)
+            Location = at
+            host.Controls.Add(Me)
+            BringToFront()
+        End Sub
+
+        Private Sub Take(index As Integer)
+            Close()
+            _pick(index)
+        End Sub
+
+        Friend Sub Close()
+            If Parent Is Nothing Then Return
+            Parent.Controls.Remove(Me)
+            BeginInvoke(New Action(AddressOf Dispose))
+        End Sub
+
+        ''' <summary>A key pressed in the grid while the list is open; true when the list took it.</summary>
+        Friend Function TakeKey(keyData As Keys) As Boolean
+            Dim at = If(CurrentRow Is Nothing, -1, CurrentRow.Index)
+            Select Case keyData
+                Case Keys.Down, Keys.Up
+                    Dim i = If(keyData = Keys.Down, Math.Min(at + 1, Rows.Count - 1), Math.Max(at - 1, 0))
+                    If i >= 0 Then CurrentCell = Rows(i).Cells(0)
+                Case Keys.Enter
+                    If at >= 0 Then Take(at) Else Close()
+                Case Keys.Escape, Keys.F4, Keys.Alt Or Keys.Down
+                    Close()
+                Case Else
+                    Return False
+            End Select
             Return True
         End Function
     End Class
