@@ -211,7 +211,9 @@ Namespace DevExpress.XtraEditors
         ''' <summary>As on Windows, a disabled editor left runs no leave-check, nor does one while another runs (Mono raises one as
         ''' the other's message box takes the focus); a check that puts the focus on a box (this one, as "can not be left
         ''' blank" does, or the next, as "go on to the courier" does) ends the move there: the move that raised it is dropped,
-        ''' and the focus goes to that box without checking this one again. A hidden box is not checked either (HiddenByItself).</summary>
+        ''' and the focus goes to that box without checking this one again. A box whose check refuses the move keeps the focus,
+        ''' as on Windows (Mono's message box took it and gave it back to no box, so typing went nowhere until a click). A hidden
+        ''' box is not checked either (HiddenByItself).</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
             If (Not Enabled AndAlso ContainsFocus) OrElse HiddenByItself OrElse _disabledUnchecked OrElse _leaveCheck IsNot Nothing Then Return
             If _checkedLeave Then
@@ -244,7 +246,12 @@ Namespace DevExpress.XtraEditors
             If asked Is Nothing OrElse asked Is Me Then
                 _refused = True
                 _refusedText = Text
-                BeginInvoke(New Action(Sub() _refused = False))
+                Dim f = FindForm()
+                BeginInvoke(New Action(Sub()
+                                           _refused = False
+                                           ReleaseCapture(f)
+                                           If Not ContainsFocus AndAlso Inner IsNot Nothing AndAlso Inner.CanFocus Then Inner.Focus()
+                                       End Sub))
             Else
                 BeginInvoke(New Action(Sub()
                                            If Not ContainsFocus OrElse Not asked.CanFocus Then Return
@@ -262,10 +269,13 @@ Namespace DevExpress.XtraEditors
         Private Shared _leaveCheck As BaseEdit
         Private Shared _focusAsked As Control
         Private Shared _leaving As BaseEdit
+        Private Shared _leaveFocus As BaseEdit
+        Private Shared _keptIn As BaseEdit
 
         ''' <summary>Focuses the editor; asked for during a leave-check, it is where that check leaves the focus.</summary>
         Public Shadows Function Focus() As Boolean
             If _leaveCheck IsNot Nothing Then _focusAsked = Me
+            If _leaving IsNot Nothing Then _leaveFocus = Me
             Return MyBase.Focus()
         End Function
 
@@ -297,19 +307,45 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>As on Windows, a box that the focus passes through while another's Leave runs (its handler shows a message
         ''' and puts the focus back on its own box) raises no Leave: Mono raised it, and two empty boxes' checks answered each
-        ''' other without end.</summary>
+        ''' other without end. A Leave handler that puts the focus on a box (its own, as "Last Name Cannot be Blank" does)
+        ''' ends the move there: Mono moves the focus twice for one click in a box, and the second move, which left that box
+        ''' again and showed the message again, keeps the focus in it unchecked.</summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
             If _leaving Is Nothing AndAlso Not _disabledUnchecked AndAlso Not LeftForMdiParent() Then
                 _leaving = Me
+                Dim kept = _keptIn Is Me
+                _leaveFocus = Nothing
                 Try
-                    MyBase.OnLeave(e)
-                    Item.RaiseLeave(Me, e)
+                    If kept Then
+                        MyBase.Focus()
+                    Else
+                        MyBase.OnLeave(e)
+                        Item.RaiseLeave(Me, e)
+                    End If
                 Finally
                     _leaving = Nothing
                 End Try
+                If Not kept AndAlso _leaveFocus IsNot Nothing AndAlso _leaveFocus.ContainsFocus AndAlso IsHandleCreated Then
+                    _keptIn = _leaveFocus
+                    Dim f = FindForm()
+                    BeginInvoke(New Action(Sub()
+                                               _keptIn = Nothing
+                                               ReleaseCapture(f)
+                                           End Sub))
+                End If
             End If
             If Not HiddenByItself Then OnPropertiesChanged()
             If Inner IsNot Nothing AndAlso Item.AppearanceFocused.Options.UseBackColor AndAlso Not Item.Appearance.Options.UseBackColor Then Inner.BackColor = SystemColors.Window
+        End Sub
+
+        ''' <summary>As on Windows, where a message box takes the mouse from the box clicked: Mono gave it the mouse once the
+        ''' message had closed, and the next click anywhere went to that box.</summary>
+        Private Shared Sub ReleaseCapture(c As Control)
+            If c Is Nothing Then Return
+            If c.Capture Then c.Capture = False
+            For Each child As Control In c.Controls
+                ReleaseCapture(child)
+            Next
         End Sub
 
         ''' <summary>As on Windows, where a click on the MDI window's background or menu leaves the focus in its child, a box

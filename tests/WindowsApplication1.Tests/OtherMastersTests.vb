@@ -274,6 +274,8 @@ Public Class OtherMastersTests
             ' The user leaves the code empty and goes on to the description.
             Dim shown = Doing(Sub() CType(Member(opened.Screen, "ctxtReasonDescription"), Control).Focus(), DialogResult.OK)
             Assert.Equal({"Reject Reason Code can not be Left Empty"}, shown)
+            ' The refused code box keeps the focus, so the user types the code at once.
+            Assert.True(CType(Member(opened.Screen, "ntxtReasonCode"), Control).ContainsFocus)
         Finally
             Leave(opened)
         End Try

@@ -305,6 +305,32 @@ Public Class UtiMastersTests
     End Sub
 
     ''' <summary>
+    ''' The agent master's empty last name, left by a click in the address (Mono moves the focus twice for one click), is
+    ''' told once, and the focus is back in the last name, where the user types it.
+    ''' </summary>
+    <Fact>
+    Public Sub AgentLastNameLeftEmptyIsToldOnceAndKeepsTheFocus()
+        Dim opened = Masters.Opened("mnuagent", "FrmAgentMaster")
+        Dim screen = opened.Screen
+        Try
+            Masters.Click(screen, "Add")
+            Masters.Type(screen, "ctxtAgentFirstName", "Ravi")
+            Dim lastName = CType(Masters.Member(screen, "ctxtAgentLastName"), DevExpress.XtraEditors.TextEdit)
+            Masters.Doing(Sub() lastName.Focus())
+            Dim address = CType(Masters.Member(screen, "ctxtAgentAddress1"), DevExpress.XtraEditors.TextEdit).MaskBox
+            Dim press = Sub(kind As Integer) GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(address, {Message.Create(address.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr(5 Or (5 << 16)))})
+            Dim shown = Masters.Doing(Sub()
+                                          press(&H201)
+                                          press(&H202)
+                                      End Sub, DialogResult.OK)
+            Assert.Equal({"Last Name Cannot be Blank"}, shown)
+            Assert.True(lastName.ContainsFocus)
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The RM master through its toolbar: Add gives the next employee code, the RM is saved, found again with
     ''' Browse, renamed and deleted.
     ''' </summary>
