@@ -213,9 +213,10 @@ Namespace DevExpress.XtraEditors
         ''' blank" does, or the next, as "go on to the courier" does) ends the move there: the move that raised it is dropped,
         ''' and the focus goes to that box without checking this one again. A box whose check refuses the move keeps the focus,
         ''' as on Windows (Mono's message box took it and gave it back to no box, so typing went nowhere until a click). A hidden
-        ''' box is not checked either (HiddenByItself).</summary>
+        ''' box is not checked either (HiddenByItself), nor one that the focus passes through while another box's Leave runs
+        ''' (Create User's password, clicked while the empty user name's Leave put the focus back).</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            If (Not Enabled AndAlso ContainsFocus) OrElse HiddenByItself OrElse _disabledUnchecked OrElse _leaveCheck IsNot Nothing Then Return
+            If (Not Enabled AndAlso ContainsFocus) OrElse HiddenByItself OrElse _disabledUnchecked OrElse _leaveCheck IsNot Nothing OrElse (_leaving IsNot Nothing AndAlso _leaving IsNot Me) Then Return
             If _checkedLeave Then
                 _checkedLeave = False
                 Return

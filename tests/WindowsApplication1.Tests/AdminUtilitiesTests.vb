@@ -381,6 +381,27 @@ Public Class AdminUtilitiesTests
             menu.Dispose()
         End Try
     End Sub
+    ''' <summary>A new user's empty name, left by a click in the password box, is told once: the password, which the focus
+    ''' only passes through, is not checked ("Minimum Length of Password Should be 8"), and the name box keeps the focus.</summary>
+    <Fact>
+    Public Sub EmptyUserNameLeftByAClickInThePasswordIsToldOnce()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
+            LoginTests.Answering(Sub() Toolbar(user, "Add"))
+            Dim name = CType(Member(user, "ctxtUserName"), DevExpress.XtraEditors.TextEdit)
+            LoginTests.Answering(Sub() name.Focus())
+            Dim password = CType(Member(user, "ctxtPassword"), DevExpress.XtraEditors.TextEdit).MaskBox
+            Assert.Equal({"User Name Cannot be Blank"}, OtherMastersTests.Doing(Sub() OtherMastersTests.ClickIn(password), DialogResult.OK))
+            Assert.True(name.ContainsFocus)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub RoleGivenInUserwiseRolesIsFoundAgainByBrowseAsGranted()
         Using ftp As New FtpReceiver()

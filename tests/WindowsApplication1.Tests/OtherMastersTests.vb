@@ -154,6 +154,13 @@ Public Class OtherMastersTests
         Return Doing(Sub() item.PerformClick(), answer, pick)
     End Function
 
+    ''' <summary>Clicks in a box as Mono hands a click on to it: its button pressed and let go.</summary>
+    Friend Shared Sub ClickIn(box As Control)
+        For Each kind In {&H201, &H202}
+            GetType(Control).GetMethod("WndProc", Any).Invoke(box, {Message.Create(box.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr(5 Or (5 << 16)))})
+        Next
+    End Sub
+
     Friend Shared Sub Type(screen As Form, field As String, text As String)
         Dim box As Control = Member(screen, field)
         box.Text = text

@@ -318,11 +318,7 @@ Public Class UtiMastersTests
             Dim lastName = CType(Masters.Member(screen, "ctxtAgentLastName"), DevExpress.XtraEditors.TextEdit)
             Masters.Doing(Sub() lastName.Focus())
             Dim address = CType(Masters.Member(screen, "ctxtAgentAddress1"), DevExpress.XtraEditors.TextEdit).MaskBox
-            Dim press = Sub(kind As Integer) GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(address, {Message.Create(address.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr(5 Or (5 << 16)))})
-            Dim shown = Masters.Doing(Sub()
-                                          press(&H201)
-                                          press(&H202)
-                                      End Sub, DialogResult.OK)
+            Dim shown = Masters.Doing(Sub() Masters.ClickIn(address), DialogResult.OK)
             Assert.Equal({"Last Name Cannot be Blank"}, shown)
             Assert.True(lastName.ContainsFocus)
         Finally
