@@ -305,6 +305,28 @@ Public Class UtiMastersTests
     End Sub
 
     ''' <summary>
+    ''' The agent master's empty last name, left by a click in the address (Mono moves the focus twice for one click), is
+    ''' told once, and the focus is back in the last name, where the user types it.
+    ''' </summary>
+    <Fact>
+    Public Sub AgentLastNameLeftEmptyIsToldOnceAndKeepsTheFocus()
+        Dim opened = Masters.Opened("mnuagent", "FrmAgentMaster")
+        Dim screen = opened.Screen
+        Try
+            Masters.Click(screen, "Add")
+            Masters.Type(screen, "ctxtAgentFirstName", "Ravi")
+            Dim lastName = CType(Masters.Member(screen, "ctxtAgentLastName"), DevExpress.XtraEditors.TextEdit)
+            Masters.Doing(Sub() lastName.Focus())
+            Dim address = CType(Masters.Member(screen, "ctxtAgentAddress1"), DevExpress.XtraEditors.TextEdit).MaskBox
+            Dim shown = Masters.Doing(Sub() Masters.ClickIn(address), DialogResult.OK)
+            Assert.Equal({"Last Name Cannot be Blank"}, shown)
+            Assert.True(lastName.ContainsFocus)
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The RM master through its toolbar: Add gives the next employee code, the RM is saved, found again with
     ''' Browse, renamed and deleted.
     ''' </summary>
