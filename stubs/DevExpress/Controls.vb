@@ -416,7 +416,9 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
-    ''' <summary>The message box: shows a WinForms MessageBox and returns the button pressed.</summary>
+    ''' <summary>The message box: shows a WinForms MessageBox and returns the button pressed. As on Windows, the control that held
+    ''' the focus gets it back as the box closes (Mono gave it to no control, and typing went nowhere until a click); a
+    ''' message of a box's Leave or Validating check leaves the focus to that check.</summary>
     Public NotInheritable Class XtraMessageBox
         Private Sub New()
         End Sub
@@ -424,13 +426,28 @@ Namespace DevExpress.XtraEditors
         Public Shared Property SmartTextWrap As Boolean
 
         Public Shared Function Show(text As String, Optional caption As String = "", Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As MessageBoxIcon = MessageBoxIcon.None, Optional defaultButton As MessageBoxDefaultButton = MessageBoxDefaultButton.Button1) As DialogResult
-            Return MessageBox.Show(text, caption, buttons, icon, defaultButton)
+            Return Refocusing(Function() MessageBox.Show(text, caption, buttons, icon, defaultButton))
         End Function
         Public Shared Function Show(owner As IWin32Window, text As String, Optional caption As String = "", Optional buttons As MessageBoxButtons = MessageBoxButtons.OK, Optional icon As MessageBoxIcon = MessageBoxIcon.None, Optional defaultButton As MessageBoxDefaultButton = MessageBoxDefaultButton.Button1) As DialogResult
-            Return MessageBox.Show(owner, text, caption, buttons, icon, defaultButton)
+            Return Refocusing(Function() MessageBox.Show(owner, text, caption, buttons, icon, defaultButton))
         End Function
         Public Shared Function Show(lookAndFeel As UserLookAndFeel, text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon) As DialogResult
-            Return MessageBox.Show(text, caption, buttons, icon)
+            Return Refocusing(Function() MessageBox.Show(text, caption, buttons, icon))
+        End Function
+
+        Private Shared Function Refocusing(show As Func(Of DialogResult)) As DialogResult
+            Dim held = Application.OpenForms.Cast(Of Form)().Select(Function(f) FocusedIn(f)).FirstOrDefault(Function(c) c IsNot Nothing)
+            Dim answer = show()
+            If held IsNot Nothing AndAlso Not held.IsDisposed AndAlso held.CanFocus AndAlso Not held.Focused AndAlso Not BaseEdit.InLeaveCheck Then held.Focus()
+            Return answer
+        End Function
+
+        Private Shared Function FocusedIn(c As Control) As Control
+            If c.Focused Then Return c
+            For Each child As Control In c.Controls
+                If child.ContainsFocus Then Return FocusedIn(child)
+            Next
+            Return Nothing
         End Function
     End Class
 End Namespace

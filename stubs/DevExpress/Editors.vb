@@ -216,7 +216,7 @@ Namespace DevExpress.XtraEditors
         ''' box is not checked either (HiddenByItself), nor one that the focus passes through while another box's Leave runs
         ''' (Create User's password, clicked while the empty user name's Leave put the focus back).</summary>
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            If (Not Enabled AndAlso ContainsFocus) OrElse HiddenByItself OrElse _disabledUnchecked OrElse _leaveCheck IsNot Nothing OrElse (_leaving IsNot Nothing AndAlso _leaving IsNot Me) Then Return
+            If (Not Enabled AndAlso ContainsFocus) OrElse HiddenByItself OrElse _disabledUnchecked OrElse _leaveCheck IsNot Nothing OrElse (_leaving IsNot Nothing AndAlso _leaving IsNot Me) OrElse ByMdiActivation() Then Return
             If _checkedLeave Then
                 _checkedLeave = False
                 Return
@@ -262,6 +262,25 @@ Namespace DevExpress.XtraEditors
                                        End Sub))
             End If
         End Sub
+        Protected Overrides Sub OnValidated(e As EventArgs)
+            If Not ByMdiActivation() Then MyBase.OnValidated(e)
+        End Sub
+
+        ''' <summary>As on Windows, where activating an MDI child validates nothing: Mono's MdiClient.ActivateChild makes the child
+        ''' the MDI window's active control, which validated the child's focused box (twice as a screen opened, before the user
+        ''' typed: Brokerage Reduction's "Client Code Cannot Blank").</summary>
+        Private Function ByMdiActivation() As Boolean
+            Dim f = FindForm()
+            If f Is Nothing OrElse Not f.IsMdiChild Then Return False
+            Return New System.Diagnostics.StackTrace(False).GetFrames().Any(Function(fr) fr.GetMethod()?.Name = "ActivateChild" AndAlso fr.GetMethod().DeclaringType?.Name = "MdiClient")
+        End Function
+
+        ''' <summary>True while a box's Leave or Validating check runs (it puts the focus where it wants).</summary>
+        Friend Shared ReadOnly Property InLeaveCheck As Boolean
+            Get
+                Return _leaveCheck IsNot Nothing OrElse _leaving IsNot Nothing
+            End Get
+        End Property
         Private _checkedLeave As Boolean
         Private _disabledUnchecked As Boolean
         Private Shared _lastEntered As BaseEdit

@@ -58,7 +58,7 @@ Public Class ClientBrokerageTests
     End Sub
 
     ''' <summary>
-    ''' Brokerage reduction: a client's terminal id brings its current slabs; a proposed delivery slab with a remark is saved as
+    ''' Brokerage reduction opens with no message; a client's terminal id brings its current slabs; a proposed delivery slab with a remark is saved as
     ''' the client's request and mailed to its branch's area manager; without a remark the screen refuses the save.
     ''' </summary>
     <Fact>
@@ -66,6 +66,7 @@ Public Class ClientBrokerageTests
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu("mnuBrokerageRedem", shown)
         Try
+            Assert.Empty(shown)
             Dim ucc = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtUccCode")
             Dim deliveryPer = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lePropDelPer")
             Dim remark = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtRemark")

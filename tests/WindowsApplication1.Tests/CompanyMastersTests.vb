@@ -155,8 +155,8 @@ Public Class CompanyMastersTests
     End Function
 
     ''' <summary>
-    ''' CDSL Company Master: Save with no DP id shows the screen's message beside it; a company with its address, PAN
-    ''' and registration is written to the CDSL company table. Its list is TORVEDOR's hidden query, so it shows none.
+    ''' CDSL Company Master: Save with no DP id shows the screen's message beside it; after the name's own message the
+    ''' typing goes on in the name; a company with its address, PAN and registration is written to the CDSL company table. Its list is TORVEDOR's hidden query, so it shows none.
     ''' </summary>
     <Fact>
     Public Sub CdslCompanyMasterSavesACompany()
@@ -171,6 +171,17 @@ Public Class CompanyMastersTests
             Dim added = Press(screen, "Add")
             Dim refused = Press(screen, "Save")
             Assert.True(shownTips.Contains("Company Id can not be left blank"), String.Join("|", added.Concat(refused).Concat(shownTips)))
+            ' The name refuses a letter it already holds ("Please enter a value"); after OK the typing goes on in it.
+            Dim name As Control = OtherMastersTests.Member(screen, "ctxtCompName")
+            Dim inner = name.Controls(0)
+            inner.Focus()
+            Dim told = OtherMastersTests.Doing(Sub()
+                                                   For Each c In "ALPHA"
+                                                       GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(inner, {Message.Create(inner.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+                                                   Next
+                                               End Sub)
+            Assert.Contains("Please enter a value", told)
+            Assert.True(inner.Focused, String.Join("|", told))
 
             OtherMastersTests.Type(screen, "ntxtDpId", "12099900")
             OtherMastersTests.Type(screen, "ctxtCompName", "CCM CDSL DP")
