@@ -1190,7 +1190,7 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>The visible columns of the popup list (all fields when none are named).</summary>
         Protected Overridable Function PopupColumns() As List(Of Tuple(Of String, String))
-            Return New List(Of Tuple(Of String, String)) From {Tuple.Create(Properties.ShownMember, Properties.ShownMember)}
+            Return Properties.PopupColumns()
         End Function
 
         ''' <summary>The list of rows, filled cell by cell (a grid bound off a form shows no rows); the current row is the value's.</summary>
@@ -1232,8 +1232,7 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function PopupColumns() As List(Of Tuple(Of String, String))
             ' As DevExpress's look-up does, an empty column list is filled with the data source's fields when the popup first opens.
             If Properties.Columns.Count = 0 Then Properties.PopulateColumns()
-            Dim cols = Properties.Columns.Where(Function(c) c.Visible).Select(Function(c) Tuple.Create(c.FieldName, c.Caption)).ToList()
-            Return If(cols.Count > 0, cols, MyBase.PopupColumns())
+            Return MyBase.PopupColumns()
         End Function
 
         Public Overloads Function GetColumnValue(column As LookUpColumnInfo) As Object

@@ -356,11 +356,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim values As New List(Of Object), shown As New List(Of Object()), fields As List(Of Tuple(Of String, String))
             Dim lookup = TryCast(c.ColumnEdit, RepositoryItemLookUpEditBase), combo = TryCast(c.ColumnEdit, RepositoryItemComboBox)
             If lookup IsNot Nothing AndAlso lookup.GetRows() IsNot Nothing Then
-                Dim named As IEnumerable(Of Tuple(Of String, String)) = Nothing
-                If TypeOf lookup Is RepositoryItemLookUpEdit Then named = DirectCast(lookup, RepositoryItemLookUpEdit).Columns.Where(Function(x) x.Visible).Select(Function(x) Tuple.Create(x.FieldName, x.Caption))
-                If TypeOf lookup Is RepositoryItemGridLookUpEditBase Then named = DirectCast(lookup, RepositoryItemGridLookUpEditBase).View.Columns.Where(Function(x) x.Visible).OrderBy(Function(x) x.VisibleIndex).Select(Function(x) Tuple.Create(x.FieldName, x.GetCaption))
-                fields = If(named?.ToList(), New List(Of Tuple(Of String, String)))
-                If fields.Count = 0 Then fields.Add(Tuple.Create(lookup.ShownMember, lookup.ShownMember))
+                fields = lookup.PopupColumns()
                 For Each r In lookup.GetRows()
                     values.Add(lookup.GetPropertyValue(r, lookup.KeyMember))
                     shown.Add(fields.Select(Function(f) lookup.GetPropertyValue(r, f.Item1)).ToArray())

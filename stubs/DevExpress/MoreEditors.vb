@@ -48,6 +48,11 @@ Namespace DevExpress.XtraEditors.Repository
             End Set
         End Property
 
+        Friend Overrides Function PopupColumns() As List(Of Tuple(Of String, String))
+            Dim cols = View.Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).Select(Function(c) Tuple.Create(c.FieldName, c.GetCaption)).ToList()
+            Return If(cols.Count > 0, cols, MyBase.PopupColumns())
+        End Function
+
         ''' <summary>The grid view the popup shows (its columns say which fields).</summary>
         Public Property View As GridView
             Get
@@ -127,11 +132,6 @@ Namespace DevExpress.XtraEditors
                 Return DirectCast(Item, RepositoryItemGridLookUpEditBase)
             End Get
         End Property
-
-        Protected Overrides Function PopupColumns() As List(Of Tuple(Of String, String))
-            Dim cols = Properties.View.Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).Select(Function(c) Tuple.Create(c.FieldName, c.GetCaption)).ToList()
-            Return If(cols.Count > 0, cols, MyBase.PopupColumns())
-        End Function
     End Class
 
     Public Class GridLookUpEdit

@@ -496,6 +496,12 @@ Namespace DevExpress.XtraEditors.Repository
             End Get
         End Property
 
+        ''' <summary>The visible columns of its popup list, field and caption (its shown member where none are named): the
+        ''' editor's popup and a grid cell's list show the same.</summary>
+        Friend Overridable Function PopupColumns() As List(Of Tuple(Of String, String))
+            Return New List(Of Tuple(Of String, String)) From {Tuple.Create(ShownMember, ShownMember)}
+        End Function
+
         Public Overrides Function GetDisplayText(value As Object) As String
             Dim shown = GetDisplayValueByKeyValue(value)
             If shown IsNot Nothing Then Return DisplayFormat.GetDisplayText(shown)
@@ -513,6 +519,11 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemLookUpEdit
         Inherits RepositoryItemLookUpEditBase
         Public ReadOnly Property Columns As New LookUpColumnInfoCollection
+
+        Friend Overrides Function PopupColumns() As List(Of Tuple(Of String, String))
+            Dim cols = Columns.Where(Function(c) c.Visible).Select(Function(c) Tuple.Create(c.FieldName, c.Caption)).ToList()
+            Return If(cols.Count > 0, cols, MyBase.PopupColumns())
+        End Function
 
         ''' <summary>Widens each column to its caption and values; gives the popup's width.</summary>
         Public Function BestFit() As Integer
