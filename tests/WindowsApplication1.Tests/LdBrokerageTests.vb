@@ -333,8 +333,9 @@ Public Class LdBrokerageTests
                                  Application.DoEvents()
                              End Sub)
                 Assert.Equal(2, jobbing.RowCount)
-                jobbing.SetRowCellValue(0, "CJOBBINGBROKCODE", "JOB01")
-                Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwlddeliverybrokerage").SetRowCellValue(0, "CDELIVERYBROKCODE", "DEL01")
+                ' Each code is picked from its cell's list: F4 opens it, Enter takes its row.
+                OtherMastersTests.OnCell(jobbing, 0, "CJOBBINGBROKCODE", Nothing, Keys.F4, Keys.Enter)
+                OtherMastersTests.OnCell(Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwlddeliverybrokerage"), 0, "CDELIVERYBROKCODE", Nothing, Keys.F4, Keys.Enter)
                 Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, AnsweringYes(Sub() Click(manager, "Save")))
                 Assert.Equal(4, ftp.Received.Count)
                 Assert.Equal("JOB01", Scalar("SELECT string_agg(cjobbingbrokcode, ',') FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH7'"))
@@ -350,7 +351,7 @@ Public Class LdBrokerageTests
                                          Click(manager, "Edit")
                                          acop.Text = "25"
                                      End Sub)
-                jobbing.SetRowCellValue(1, "CJOBBINGBROKCODE", "JOB01")
+                OtherMastersTests.OnCell(jobbing, 1, "CJOBBINGBROKCODE", Nothing, Keys.F4, Keys.Enter)
                 Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, AnsweringYes(Sub() Click(manager, "Save")))
                 Assert.Equal(25D, Scalar("SELECT nacopcharges FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH7'"))
                 Assert.Equal(2L, Scalar("SELECT count(*) FROM zensatro.tblbrokschemejob WHERE cschemecode = 'SCH7'"))

@@ -624,12 +624,15 @@ Public Class OtherMastersTests
     End Function
 
     ''' <summary>Works a grid's cell as the user does, through the grid shown: focuses the cell, opens its editor with F2 and
-    ''' types the text given, then presses the keys (Space ticks a check cell; Enter or Tab leaves the editor).</summary>
+    ''' types the text given, then presses the keys (Space ticks a check cell; Enter or Tab leaves the editor; F4 opens a
+    ''' look-up cell's list, where Enter takes the row shown).</summary>
     Friend Shared Sub OnCell(view As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer, field As String, text As String, ParamArray strokes As Keys())
         Dim shown = view.GridControl.Controls.OfType(Of DataGridView)().Single()
         shown.CurrentCell = shown.Rows(row).Cells.Cast(Of DataGridViewCell)().Single(Function(c) String.Equals(c.OwningColumn.DataPropertyName, field, StringComparison.OrdinalIgnoreCase))
-        ' A key goes to the grid as a dialog key first (Tab, Enter in an editor, Escape) and else to its KeyDown.
+        ' A key goes to the grid as a command key first (F4, an open list's keys), then as a dialog key (Tab, Enter in an
+        ' editor, Escape) and else to its KeyDown.
         Dim press = Sub(k As Keys)
+                        If CBool(GetType(Control).GetMethod("ProcessCmdKey", Any).Invoke(shown, {New Message(), k})) Then Return
                         If Not CBool(GetType(DataGridView).GetMethod("ProcessDialogKey", Any).Invoke(shown, {k})) Then
                             GetType(DataGridView).GetMethod("OnKeyDown", Any).Invoke(shown, {New KeyEventArgs(k)})
                         End If
