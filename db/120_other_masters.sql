@@ -252,7 +252,7 @@ INSERT INTO ldbo.tblzonalmaster VALUES ('WEST', 'WESTERN ZONE', '1'), ('NORTH', 
 INSERT INTO ldbo.branchho (firmnumber, branchcode, branchname) VALUES ('1', 'MUM', 'MUMBAI');
 GRANT ALL ON ldbo.tblzonalmaster, ldbo.branchho TO dba;
 CREATE TABLE zensatro.tblempmaster (
-  cempcode varchar(10) PRIMARY KEY, cempname varchar(100), cpannumber varchar(10), cbranchname varchar(100), czone varchar(10),
+  cempcode varchar(10) PRIMARY KEY, cempname varchar(100), cpannumber varchar(10), cbranchname varchar(100), czone varchar(100),
   djoiningdate date, dreleiveddate date, cdepartment varchar(50), cempgrade varchar(30), cckycempcode varchar(20),
   cckycbranchcode varchar(20), cckycregioncode varchar(20), cckycficode varchar(20), cdesignation varchar(50),
   cckycorgname varchar(100), cckycipvempcode varchar(20));

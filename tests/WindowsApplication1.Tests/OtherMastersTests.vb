@@ -215,7 +215,7 @@ Public Class OtherMastersTests
     <InlineData("mnujrgschmmaster", "frmVELNEDEXSchemeMaster", "ctxtSchemeCode", "ntxtSchemeCharges", "tblvelnedexscheme", "cscheme", "nschemecharges", "SILVER", "GOLD", "250", "500", "300")>
     <InlineData("mnuAccCategoryMaster", "frmAccCategoryMaster", "ctxtCategoryCode", "ctxtCategoryDesc", "tblclacccategory", "ccategorycode", "ccategorydesc", "LOW", "HIGH", "Low risk", "High risk", "Low risk clients")>
     <InlineData("mnudocproofmaster", "frmCmProofMaster", "ctxtGroupcode", "ctxtGroupDescription", "tblcmproof", "cproofid", "cproofdesc", "ID", "ADDR", "Identity proof", "Address proof", "Proof of identity", "leDocumentDate=O;cmbKRAEntity=Both")>
-    <InlineData("mnuEmployee", "frmEmployee", "ctxtEmployeecode", "ctxtEmployeename", "tblempmaster", "cempcode", "cempname", "E001", "E002", "Asha Rao", "Ravi Iyer", "Asha R Rao")>
+    <InlineData("mnuEmployee", "frmEmployee", "ctxtEmployeecode", "ctxtEmployeename", "tblempmaster", "cempcode", "cempname", "E001", "E002", "Asha Rao", "Ravi Iyer", "Asha R Rao", "leBranch=MUMBAI;leZonalCode=WESTERN ZONE")>
     <InlineData("mIntroducer", "frmIntroducerInfo", "ctxtIntroducerCode", "ctxtIntroducerName", "tblintroducer", "cintroducercode", "cintroducername", "IN1", "IN2", "Mehta Associates", "Shah Brothers", "Mehta and Associates")>
     <InlineData("mnuproductmast", "FrmProductMaster", "ctxtProductcode", "ctxtProductName", "tblproduct", "cproductcode", "cproductname", "EQ", "MF", "Equity", "Funds", "Equities")>
     <InlineData("mnusubproduct", "FrmSubProductMaster", "ctxtSubProductcode", "ctxtSubProductName", "tblsubproduct", "csubproductcode", "csubproductname", "SP1", "SP2", "Delivery", "Intraday", "Deliveries", "leProductCode=CASH")>
