@@ -1440,6 +1440,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return MyBase.ProcessDialogKey(keyData)
         End Function
 
+        ''' <summary>The grid keeps the focus as a cell's editor closes (Enter, Tab, Escape): Mono gave a removed editor's focus to
+        ''' the form's first box, whose Leave and Validating then ran as the grid took it back.</summary>
+        Protected Overrides Sub OnControlRemoved(e As ControlEventArgs)
+            If e.Control.ContainsFocus Then Focus()
+            MyBase.OnControlRemoved(e)
+        End Sub
+
         Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
             Dim editing = IsCurrentCellInEditMode
             If editing AndAlso EditingControl IsNot Nothing Then

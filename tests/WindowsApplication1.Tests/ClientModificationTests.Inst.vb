@@ -69,6 +69,8 @@ Partial Public Class ClientModificationTests
             InstInvoke(f, "ccboFirmnumber_Validated")
             ctl("Rdgrprecselection").SelectedIndex = 0
             Dim refresh As DevExpress.XtraEditors.SimpleButton = ctl("cmdRefresh")
+            ' The click on Refresh takes the focus from the firm box.
+            refresh.Focus()
             ' The screen's own message (Select Client Code) under its caption.
             Assert.Equal({"ZENSATRO - " & f.Text}, LoginTests.Answering(Sub() refresh.PerformClick()))
             ctl("ctxtldclientcode").Text = "INST01"
@@ -92,9 +94,9 @@ Partial Public Class ClientModificationTests
 
             ' The BSE slab ends on a Friday: leaving its valid-upto date adds the open-ended row, which takes the new code.
             Dim jobbing As DevExpress.XtraGrid.Views.Grid.GridView = ctl("grvwldjobbingbrokerage")
-            jobbing.FocusedRowHandle = 0
-            jobbing.FocusedColumn = jobbing.Columns("DVALIDUPTO")
-            jobbing.SetRowCellValue(0, "DVALIDUPTO", New Date(2030, 3, 29))
+            ' The date typed in its cell and Enter leave the firm box alone (its Validated cleared the client's name).
+            OtherMastersTests.OnCell(jobbing, 0, "DVALIDUPTO", "29/03/2030", Keys.Enter)
+            Assert.Equal("INSTITUTION ONE FUND", ctl("lblclientname").Text)
             Assert.Empty(LoginTests.Answering(Sub() jobbing.FocusedColumn = jobbing.Columns("BROKCODE")))
             Assert.Equal(3, jobbing.RowCount)
             Assert.Equal({"JB02", "BSE", "INST01"}, {CStr(jobbing.GetRowCellValue(2, "BROKCODE")), CStr(jobbing.GetRowCellValue(2, "CEXCHCODE")), CStr(jobbing.GetRowCellValue(2, "CLDOWNCODE"))})
