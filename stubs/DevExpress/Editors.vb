@@ -327,11 +327,14 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>As on Windows, a box that the focus passes through while another's Leave runs (its handler shows a message
         ''' and puts the focus back on its own box) raises no Leave: Mono raised it, and two empty boxes' checks answered each
-        ''' other without end. A Leave handler that puts the focus on a box (its own, as "Last Name Cannot be Blank" does)
-        ''' ends the move there: Mono moves the focus twice for one click in a box, and the second move, which left that box
-        ''' again and showed the message again, keeps the focus in it unchecked.</summary>
+        ''' other without end. Nor does a box entered before another's Validating check has run (Mono enters the next box
+        ''' first, Windows checks first and enters none when the check refuses): that check's message and its focus back on
+        ''' its own box left it, and Create User's refused password brought "Re-Enter Password does not Match" after it. A
+        ''' Leave handler that puts the focus on a box (its own, as "Last Name Cannot be Blank" does) ends the move there: Mono
+        ''' moves the focus twice for one click in a box, and the second move, which left that box again and showed the
+        ''' message again, keeps the focus in it unchecked.</summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
-            If _leaving Is Nothing AndAlso Not _disabledUnchecked AndAlso Not LeftForMdiParent() Then
+            If _leaving Is Nothing AndAlso (_leaveCheck Is Nothing OrElse _leaveCheck Is Me) AndAlso Not _disabledUnchecked AndAlso Not LeftForMdiParent() Then
                 _leaving = Me
                 Dim kept = _keptIn Is Me
                 _leaveFocus = Nothing

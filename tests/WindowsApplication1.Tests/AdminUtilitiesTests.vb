@@ -401,6 +401,29 @@ Public Class AdminUtilitiesTests
             menu.Dispose()
         End Try
     End Sub
+    ''' <summary>A refused password left by a click in the re-enter box is told once: that box, which the focus only passes
+    ''' through, raises no "Re-Enter Password does not Match", and the password stays in its box with the focus.</summary>
+    <Fact>
+    Public Sub RefusedPasswordLeftByAClickInTheReEnterBoxIsToldOnce()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
+            LoginTests.Answering(Sub() Toolbar(user, "Add"))
+            CType(Member(user, "ctxtUserName"), Control).Text = "H53EUSER"
+            Dim password = CType(Member(user, "ctxtPassword"), DevExpress.XtraEditors.TextEdit)
+            LoginTests.Answering(Sub() password.Focus())
+            password.Text = "Pass1234"
+            Dim again = CType(Member(user, "ctxtReEnterPassword"), DevExpress.XtraEditors.TextEdit).MaskBox
+            Assert.Equal({"Password Can't Contain Alphabet And is digit Only"}, OtherMastersTests.Doing(Sub() OtherMastersTests.ClickIn(again), DialogResult.OK))
+            Assert.True(password.ContainsFocus)
+            Assert.Equal("Pass1234", password.Text)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+        End Try
+    End Sub
 
     <Fact>
     Public Sub RoleGivenInUserwiseRolesIsFoundAgainByBrowseAsGranted()
