@@ -715,10 +715,13 @@ Namespace DevExpress.XtraEditors
         Protected Overridable Sub OnButtonClick(e As ButtonPressedEventArgs)
         End Sub
 
-        ''' <summary>A click on a button: the editor takes the focus first (unless the box left refuses it), then the button acts.</summary>
+        ''' <summary>A click on a button: the editor takes the focus first (its box, or itself where its text box is hidden, so that
+        ''' leaving it runs its leave-check: the SIP details' trigger day fills the period's start), unless the box left refuses
+        ''' it, then the button acts.</summary>
         Private Sub ClickButton(button As EditorButton)
             If Not ContainsFocus AndAlso MaskBox.CanFocus Then MaskBox.Focus()
-            If ContainsFocus OrElse Not MaskBox.CanFocus Then PerformClick(button)
+            If Not ContainsFocus AndAlso Not MaskBox.CanFocus Then Focus()
+            If ContainsFocus OrElse Not CanFocus Then PerformClick(button)
         End Sub
 
         Protected Friend Overrides Sub OnPropertiesChanged()

@@ -104,7 +104,7 @@ Public Class UtiMastersTests
 
     ''' <summary>
     ''' SIP details saves a plan of two scrips for a client registered for NACH: Add (the next SIP reference number), the UCC code (its client, branch and
-    ''' region come with it), tenure, trigger day (the period follows), the scrips, Save: the scrip file goes by FTP to
+    ''' region come with it), trigger day picked from its list (the period starts on it), tenure, the scrips, Save: the scrip file goes by FTP to
     ''' sp_SIPclientDetails, which keeps one row a scrip; Browse shows the plan again.
     ''' </summary>
     <Fact>
@@ -123,10 +123,17 @@ Public Class UtiMastersTests
                 Leaving(screen, "ctxtUCCcode")
                 Assert.Equal("Kiran Shah", CStr(Masters.Member(screen, "ctxtClientname").Text))
                 Assert.Equal("BR27", CStr(Masters.Member(screen, "ctxtBranchname").Text))
+                ' The trigger day's list (its text box hidden) opens with its button and takes 14 with a click; leaving it for the
+                ' tenure starts the period on that day.
+                Dim trigger As DevExpress.XtraEditors.LookUpEdit = Masters.Member(screen, "leTriggerDate")
+                Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                GetType(Control).GetMethod("OnClick", flags).Invoke(trigger.Controls.Cast(Of Control)().SelectMany(Function(c) c.Controls.OfType(Of Button)()).Single(), {EventArgs.Empty})
+                Dim days As DataGridView = GetType(DevExpress.XtraEditors.LookUpEditBase).GetField("_list", flags).GetValue(trigger)
+                GetType(DataGridView).GetMethod("OnCellClick", flags).Invoke(days, {New DataGridViewCellEventArgs(0, 1)})
+                Masters.Doing(Sub() CType(Masters.Member(screen, "ctxtTenure"), Control).Focus())
+                Assert.Equal(14, CType(Masters.Member(screen, "dPeriodfrom"), DevExpress.XtraEditors.DateEdit).DateTime.Day)
                 Masters.Type(screen, "ctxtTenure", "12")
                 Leaving(screen, "ctxtTenure")
-                CType(Masters.Member(screen, "leTriggerDate"), DevExpress.XtraEditors.BaseEdit).EditValue = "14"
-                Leaving(screen, "leTriggerDate")
                 Leaving(screen, "dPeriodfrom")
                 Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Masters.Member(screen, "grvwSIPclientDet")
                 For Each scrip In {("RELI", "RELIANCE", 10), ("INFY", "INFOSYS", 5)}
