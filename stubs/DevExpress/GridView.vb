@@ -189,6 +189,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If rows IsNot Nothing AndAlso Columns.Count = 0 AndAlso OptionsBehavior.AutoPopulateColumns Then PopulateColumns()
             ApplyFilter()
             If Dgv IsNot Nothing Then
+                HideEditor() ' a cell's open editor closes, its value unposted, as the rows or columns it edits are replaced
                 _syncing = True
                 Dgv.DataSource = rows
                 _syncing = False
@@ -229,6 +230,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         ''' <summary>Shows the visible columns, in their order, in the data grid view.</summary>
         Private Sub BuildGridColumns()
             If Dgv Is Nothing Then Return
+            HideEditor()
             _syncing = True
             Dgv.Columns.Clear()
             For Each c In Columns.Where(Function(x) x.Visible).OrderBy(Function(x) x.VisibleIndex)

@@ -142,13 +142,16 @@ Public Class UtiMastersTests
                     view.SetRowCellValue(view.RowCount - 1, "FIBSACCT", scrip.Item2)
                     view.SetRowCellValue(view.RowCount - 1, "QUANTITY", scrip.Item3)
                 Next
+                ' The last quantity typed over in its cell, left open as Save is clicked: the save takes the 5 posted.
+                Masters.Doing(Sub() view.GridControl.Focus())
+                Masters.OnCell(view, 1, "QUANTITY", "7")
                 Dim saved = Masters.Click(screen, "Save")
                 Assert.True(saved.Any(Function(m) m.Contains("Saved Successfully")), String.Join("|", saved))
                 Dim stored = Masters.Rows($"select cscripcode, nquantity, cclientname, ntenure, dperiodto - dperiodfrom > 300 from tblsipclientdet where nsiprefno = {refno} order by cscripcode")
                 Assert.Equal({"INFY|5|Kiran Shah|12|True", "RELI|10|Kiran Shah|12|True"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v).Trim()))))
 
                 LoginTests.Answering(Sub() screen.GetType().GetMethod("frmSIPclientDetails_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {screen, New KeyEventArgs(Keys.Escape)}))
-                Masters.Click(screen, "Browse", pick:=refno)
+                Assert.Equal({"Browse : SIP Client Details"}, Masters.Click(screen, "Browse", pick:=refno))
                 Assert.Equal("SIP27", CStr(Masters.Member(screen, "ctxtUCCcode").Text))
                 Assert.Equal(2, view.RowCount)
             Finally
