@@ -722,8 +722,9 @@ Namespace DevExpress.XtraEditors
         ''' leaving it runs its leave-check: the SIP details' trigger day fills the period's start), unless the box left refuses
         ''' it, then the button acts.</summary>
         Private Sub ClickButton(button As EditorButton)
-            If Not ContainsFocus AndAlso MaskBox.CanFocus Then MaskBox.Focus()
-            If Not ContainsFocus AndAlso Not MaskBox.CanFocus Then Focus()
+            If Not ContainsFocus Then
+                If MaskBox.CanFocus Then MaskBox.Focus() Else Focus()
+            End If
             If ContainsFocus OrElse Not CanFocus Then PerformClick(button)
         End Sub
 
