@@ -49,7 +49,7 @@ Partial Public Class UsrCDSLDetails
             ' lcComboAddress empty and the query uses the pin alone.
             If lccontrolname = "CTXTCDSLSHPINCODE" Then
                 lcComboAddress = ctxtcdslshcity.Text.ToString().Trim()
-            ElseIf lccontrolname = "CTXTCDSLTHPINCODE" Then
+            ElseIf lccontrolname = "NTXTCDSLTHPINCODE" Then
                 lcComboAddress = ctxtcdslthcity.Text.ToString().Trim()
             ElseIf lccontrolname = "CTXTCDSLPERMANENTPIN" Then
                 lcComboAddress = ctxtcdslpermanentcity.Text.ToString().Trim()
@@ -69,7 +69,7 @@ Partial Public Class UsrCDSLDetails
                 lcComboAddress = ctxtcdsl3rdnomcity.Text.ToString().Trim()
             ElseIf lccontrolname = "CTXTCDSL3RDNMGUARPIN" Then
                 lcComboAddress = ctxtcdsl3rdnmguarcity.Text.ToString().Trim()
-            ElseIf lccontrolname = "CTXTCDSLGUARDIANPIN" Then
+            ElseIf lccontrolname = "CTXTCDSLGUARDIANPINCODE" Then
                 lcComboAddress = ctxtcdslguardiancity.Text.ToString().Trim()
             ElseIf lccontrolname = "CTXTCDSLNRIINDIANPIN" Then
                 lcComboAddress = ctxtcdslnriindiancity.Text.ToString().Trim()
@@ -159,7 +159,7 @@ Partial Public Class UsrCDSLDetails
                     If lccontrolname = "CTXTCDSLSHPINCODE" Then
                         ctxtcdslshstate.Text = dtStatecitypin.Rows(0)("four_digit_code").ToString().Trim()
                         ctxtcdslshcity.Text = dtStatecitypin.Rows(0)("long_name").ToString().Trim()
-                    ElseIf lccontrolname = "CTXTCDSLTHPINCODE" Then
+                    ElseIf lccontrolname = "NTXTCDSLTHPINCODE" Then
                         ctxtcdslthstate.Text = dtStatecitypin.Rows(0)("four_digit_code").ToString().Trim()
                         ctxtcdslthcity.Text = dtStatecitypin.Rows(0)("long_name").ToString().Trim()
                     ElseIf lccontrolname = "CTXTCDSLPERMANENTPIN" Then
@@ -189,7 +189,7 @@ Partial Public Class UsrCDSLDetails
                     ElseIf lccontrolname = "CTXTCDSL3RDNMGUARPIN" Then
                         ctxtcdsl3rdnmguardianstate.Text = dtStatecitypin.Rows(0)("four_digit_code").ToString().Trim()
                         ctxtcdsl3rdnmguarcity.Text = dtStatecitypin.Rows(0)("long_name").ToString().Trim()
-                    ElseIf lccontrolname = "CTXTCDSLGUARDIANPIN" Then
+                    ElseIf lccontrolname = "CTXTCDSLGUARDIANPINCODE" Then
                         ctxtcdslguardianstate.Text = dtStatecitypin.Rows(0)("four_digit_code").ToString().Trim()
                         ctxtcdslguardiancity.Text = dtStatecitypin.Rows(0)("long_name").ToString().Trim()
                     ElseIf lccontrolname = "CTXTCDSLNRIINDIANPIN" Then

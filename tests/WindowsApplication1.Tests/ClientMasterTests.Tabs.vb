@@ -352,6 +352,13 @@ Partial Public Class ClientMasterTests
             permanentPin.Text = "560001"
             Assert.Empty(Leave(permanentPin))
             Assert.Equal(("BANGALORE", "KA"), (permanentCity.Text, Field(screen, "loUsrCDSLDetails", "ctxtcdslpermanentstate").Text))
+            ' So do the third holder's and the guardian's pins.
+            For Each box In {("ntxtcdslthpincode", "ctxtcdslthcity", "ctxtcdslthstate"), ("ctxtcdslguardianpincode", "ctxtcdslguardiancity", "ctxtcdslguardianstate")}
+                Field(screen, "loUsrCDSLDetails", box.Item2).Text = "POONA"
+                Field(screen, "loUsrCDSLDetails", box.Item1).Text = "411001"
+                Assert.Empty(Leave(Field(screen, "loUsrCDSLDetails", box.Item1)))
+                Assert.Equal(("PUNE", "MH"), (Field(screen, "loUsrCDSLDetails", box.Item2).Text, Field(screen, "loUsrCDSLDetails", box.Item3).Text))
+            Next
         Finally
             Close(screen, menu)
         End Try
