@@ -275,9 +275,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         ''' <summary>The new-item row that OptionsView.NewItemRowPosition asks for while the view takes new rows: a line
-        ''' above or below its rows. A click on it, or Down on the last row, adds a row (InitNewRow) and focuses it; as the
-        ''' library adds the new-item row's row only once a cell of it is edited, the row added goes again when it is left
-        ''' before a user posts a cell of it.</summary>
+        ''' above or below its rows. A click on it, or Down on the last row, adds a row (InitNewRow) and focuses it (a click
+        ''' its cell under the click); as the library adds the new-item row's row only once a cell of it is edited, the row
+        ''' added goes again when it is left before a user posts a cell of it.</summary>
         Private Sub ShowNewItemRow(editable As Boolean)
             Dim shown = editable AndAlso OptionsView.NewItemRowPosition <> NewItemRowPosition.None AndAlso OptionsBehavior.AllowAddRows <> DefaultBoolean.False
             If _newItemRow Is Nothing Then
@@ -285,6 +285,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 _newItemRow = New Label With {.Text = "Click here to add a new row", .Height = Dgv.RowTemplate.Height + 2, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle,
                     .BackColor = SystemColors.Window, .ForeColor = SystemColors.GrayText, .TextAlign = ContentAlignment.MiddleLeft}
                 AddHandler _newItemRow.Click, Sub() AddNewItemRow()
+                AddHandler _newItemRow.MouseClick, Sub(s, e) FocusColumnAt(e.X + _newItemRow.Left - Dgv.Left)
                 Dgv.Parent.Controls.Add(_newItemRow)
             End If
             _newItemRow.Dock = If(OptionsView.NewItemRowPosition = NewItemRowPosition.Top, DockStyle.Top, DockStyle.Bottom)
@@ -303,6 +304,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dgv.Focus()
             Return True
         End Function
+
+        ''' <summary>Focuses the shown column at this x of the grid, as a click on the new-item row edits the cell under it.</summary>
+        Private Sub FocusColumnAt(x As Integer)
+            Dim hit = Dgv.Columns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c) Dgv.GetColumnDisplayRectangle(c.Index, False).Left <= x AndAlso x < Dgv.GetColumnDisplayRectangle(c.Index, False).Right)
+            If hit IsNot Nothing AndAlso ColumnOf(hit.Index) IsNot Nothing Then FocusedColumn = ColumnOf(hit.Index)
+        End Sub
 
         Private Sub DropUntouchedRow()
             If _addedRow Is Nothing Then Return

@@ -274,7 +274,8 @@ Public Class ClientMasterTests
         End Try
     End Sub
 
-    ''' <summary>After New (Ctrl+N) the multi-firm tab's grid shows its columns, the firm and the client code.</summary>
+    ''' <summary>After New (Ctrl+N) the multi-firm tab's grid shows its columns, the firm and the client code; a click on
+    ''' its new-item row under the firm column, after a firm's client code was entered, takes the firm next.</summary>
     <Fact>
     Public Sub NewClientsMultiFirmGridShowsItsColumns()
         LogIn()
@@ -285,6 +286,15 @@ Public Class ClientMasterTests
             Press(screen, Keys.Control Or Keys.N)
             Dim firms = Grid(screen, "loUsrMultiFirm", "grVwMultifirmDetails")
             Assert.Equal({"LD_FIRMNAME", "CTXTMFBROKERCODE"}, firms.VisibleColumns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Select(Function(c) c.FieldName))
+            AddRow(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "F22", "CTXTMFBROKERCODE", "T22MF")
+            OtherMastersTests.OnCell(firms, 0, "CTXTMFBROKERCODE", Nothing)
+            Dim cells = firms.GridControl.Controls.OfType(Of DataGridView)().Single()
+            Dim firmColumn = cells.GetColumnDisplayRectangle(cells.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.DataPropertyName = "LD_FIRMNAME").Index, False)
+            Dim newItemRow = firms.GridControl.Controls.OfType(Of Label)().Single()
+            Dim click As New MouseEventArgs(MouseButtons.Left, 1, firmColumn.Left + 5 + cells.Left - newItemRow.Left, 5, 0)
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(newItemRow, {click})
+            GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(newItemRow, {click})
+            Assert.Equal({1, "LD_FIRMNAME"}, {CObj(firms.FocusedRowHandle), firms.FocusedColumn.FieldName})
         Finally
             Close(screen, menu)
         End Try
