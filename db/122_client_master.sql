@@ -68,7 +68,8 @@ BEGIN
     oresult := '01No migrated record ' || coalesce(icrecordno, '') || ' for client ' || coalesce(icclientboid, ''); RETURN;
   END IF;
   FOREACH n IN ARRAY ARRAY[3, 5, 6, 7, 8, 9, 10, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24, 25, 27, 29, 30,
-      31, 32, 34, 35, 36, 37, 38, 39, 41, 42, 43, 44, 45, 46, 47, 48, 49, 50, 51, 53, 54, 56] LOOP
+      31, 32, 34, 35, 36, 37, 38, 39, 41, 42, 43, 44, 45, 46, 47, 48, 49, 50, 51, 53, 54, 56, 59, 60, 61, 62, 63, 64, 65, 66,
+      74, 75, 76, 78, 80, 83, 86, 88, 90, 91, 93, 95] LOOP
     EXECUTE format('UPDATE zensatro.tblnsdlmigration SET cimp_values%s = $1 WHERE cimp_values4 = $2 AND cimp_values2 = $3', n)
       USING f[n], icclientboid, icrecordno;
   END LOOP;

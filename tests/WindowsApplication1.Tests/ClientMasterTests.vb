@@ -400,8 +400,9 @@ Public Class ClientMasterTests
     End Sub
 
     ''' <summary>View NSDL MultiDP Record shows the first migrated NSDL account (db/122_client_master.sql); Browse
-    ''' finds the other; Edit and Save correct its address: the record goes by FTP into the import folder, where
-    ''' sp_savensdlmultidp reads it back into the account, and the screen shows it again. Exit closes the screen.</summary>
+    ''' finds the other; Edit and Save correct its address and mobile number: the record goes by FTP into the import
+    ''' folder, where sp_savensdlmultidp reads it back into the account, and the screen shows it again. Exit closes the
+    ''' screen.</summary>
     <Fact>
     Public Sub NsdlMultiDpRecordIsFoundCorrectedAndSaved()
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
@@ -424,21 +425,24 @@ Public Class ClientMasterTests
                 Assert.Equal("VIKRAM SETH", Member(Of Control)(screen, "ctxtClientName").Text)
                 Dim nsdl = Member(Of Control)(screen, "UsrNSDLDetails1")
                 Dim address = Member(Of Control)(nsdl, "ctxtnsdladdress1")
+                Dim mobile = Member(Of Control)(nsdl, "ctxtnsdlmobile")
                 Assert.Equal("4 PARK STREET", address.Text)
                 OtherMastersTests.Doing(Sub() Toolbar(screen, "Edit"))
                 address.Text = "9 LAKE ROAD"
+                mobile.Text = "9800000099"
                 shown = OtherMastersTests.Doing(Sub() Toolbar(screen, "Save"))
                 Assert.Equal({"Do You Want To Save", "Record of client 10000002 Saved Successfully"}, shown)
                 Assert.Single(ftp.Received)
                 address.Text = ""
                 OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:="10000002")
                 Assert.Equal("9 LAKE ROAD", address.Text)
+                Assert.Equal("9800000099", mobile.Text)
             Finally
                 OtherMastersTests.Doing(Sub() Toolbar(screen, "Exit"))
                 Close(Nothing, menu)
-                ' The account's address as seeded, for the next run.
+                ' The account's address and mobile number as seeded, for the next run.
                 Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
-                    Invoke(Nothing, {"update tblnsdlmigration set cimp_values13 = '4 PARK STREET' where cimp_values4 = '10000002'"})
+                    Invoke(Nothing, {"update tblnsdlmigration set cimp_values13 = '4 PARK STREET', cimp_values76 = '9800000002' where cimp_values4 = '10000002'"})
             End Try
             Assert.False(screen.Visible)
         End Using
