@@ -262,8 +262,20 @@ Namespace DevExpress.XtraEditors
                                        End Sub))
             End If
         End Sub
+        ''' <summary>As on Windows, where the box entered holds the focus while the box left is validated, a message that the
+        ''' left box's Validated shows gives the focus to the box entered: Mono moves the focus only after the checks, and the
+        ''' message gave it back to the box left, whose move on ran its Validated again, and its message, after each OK (the
+        ''' client master's KRA tab, the third holder's mobile number left with Tab).</summary>
         Protected Overrides Sub OnValidated(e As EventArgs)
-            If Not ByMdiActivation() Then MyBase.OnValidated(e)
+            If ByMdiActivation() Then Return
+            Dim before = _leftValidated
+            Dim entered = TryCast(GetContainerControl(), ContainerControl)?.ActiveControl
+            If ContainsFocus AndAlso entered IsNot Nothing AndAlso Not Contains(entered) AndAlso entered IsNot Me Then _leftValidated = Me
+            Try
+                MyBase.OnValidated(e)
+            Finally
+                _leftValidated = before
+            End Try
         End Sub
 
         ''' <summary>As on Windows, where activating an MDI child validates nothing: Mono's MdiClient.ActivateChild makes the child
@@ -275,10 +287,11 @@ Namespace DevExpress.XtraEditors
             Return New System.Diagnostics.StackTrace(False).GetFrames().Any(Function(fr) fr.GetMethod()?.Name = "ActivateChild" AndAlso fr.GetMethod().DeclaringType?.Name = "MdiClient")
         End Function
 
-        ''' <summary>True while a box's Leave or Validating check runs (it puts the focus where it wants).</summary>
+        ''' <summary>True while a box's Leave or Validating check runs (it puts the focus where it wants), or the Validated of a
+        ''' box left (the move goes on to the box entered).</summary>
         Friend Shared ReadOnly Property InLeaveCheck As Boolean
             Get
-                Return _leaveCheck IsNot Nothing OrElse _leaving IsNot Nothing
+                Return _leaveCheck IsNot Nothing OrElse _leaving IsNot Nothing OrElse _leftValidated IsNot Nothing
             End Get
         End Property
         Private _checkedLeave As Boolean
@@ -287,6 +300,7 @@ Namespace DevExpress.XtraEditors
         Private _refused As Boolean
         Private _refusedText As String
         Private Shared _leaveCheck As BaseEdit
+        Private Shared _leftValidated As BaseEdit
         Private Shared _focusAsked As Control
         Private Shared _leaving As BaseEdit
         Private Shared _leaveFocus As BaseEdit

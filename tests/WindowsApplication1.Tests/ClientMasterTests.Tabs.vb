@@ -227,7 +227,7 @@ Partial Public Class ClientMasterTests
     End Sub
 
     ''' <summary>The KRA tab (UsrKRADetails.15) copies the third holder's mobile number to the L&amp;D tab of an L&amp;D
-    ''' account as the user leaves it, and frees the PAN exemption category only while no PAN copy is attached.</summary>
+    ''' account as the user leaves it with Tab, and frees the PAN exemption category only while no PAN copy is attached.</summary>
     <Fact>
     Public Sub KraTabCopiesTheMobileAndFollowsThePanCopy()
         LogIn()
@@ -237,11 +237,20 @@ Partial Public Class ClientMasterTests
         Dim validated = GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         Try
             ' The mobile number's family flag (its AccessibleDescription, which the waiting family look-ups set) is
-            ' blank here: the number is copied, then the flag's copy fails and shows its error.
+            ' blank here: the number is copied, then the flag's copy fails and shows its error, once; the focus goes on.
+            ShowTab(screen, "tbpgkradetails")
             Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType").EditValue = 1
-            Dim mobile = Field(screen, "loUsrKRADetails", "ctxtthkramobile")
+            Dim mobile = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "loUsrKRADetails", "ctxtthkramobile")
+            OtherMastersTests.Doing(Sub() mobile.Focus())
             mobile.Text = "9800000033"
-            Assert.Equal({"ZENSATRO -  Application Error"}, LoginTests.Answering(Sub() validated.Invoke(mobile, {EventArgs.Empty})))
+            ' A message that came again after each OK stops after a second, as its box is emptied.
+            Dim emptying As New Timer With {.Interval = 2000}
+            AddHandler emptying.Tick, Sub() mobile.Text = ""
+            emptying.Start()
+            shown = OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("ProcessDialogKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(mobile.MaskBox, {Keys.Tab}), DialogResult.OK)
+            emptying.Stop()
+            Assert.Equal(1, shown.Count)
+            Assert.False(mobile.ContainsFocus)
             Assert.Equal("9800000033", Field(screen, "loUsrLDDetails", "ctxtldthmobile").Text)
             Dim panCopy = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrKRADetails", "lefhkrapancopyattached")
             Dim category = Field(screen, "loUsrKRADetails", "lefhkrapancategory")
