@@ -1209,6 +1209,13 @@ Namespace DevExpress.XtraEditors
             ChangeEditValue(EditValue, True)
         End Sub
 
+        ''' <summary>The list opens on the row of the value, as in the library: Mono's grid takes its first row as it is shown,
+        ''' so a look-up that hides its text (the client master's KRA occupation, found again) showed no sign of its value.</summary>
+        Public Overrides Sub ShowPopup()
+            MyBase.ShowPopup()
+            If IsPopupOpen Then MoveTo(ItemIndex)
+        End Sub
+
         ''' <summary>The visible columns of the popup list (all fields when none are named).</summary>
         Protected Overridable Function PopupColumns() As List(Of Tuple(Of String, String))
             Return Properties.PopupColumns()

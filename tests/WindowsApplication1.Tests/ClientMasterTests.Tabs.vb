@@ -325,6 +325,12 @@ Partial Public Class ClientMasterTests
             Assert.Equal("BUSINESS", CStr(ldOccupation.EditValue))
             Assert.Equal(5, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", "lensdloccupation").EditValue))
             Assert.True(other.Enabled)
+            ' The look-up hides its text: its list, opened again, marks the occupation chosen.
+            occupation.ShowPopup()
+            Dim list = CType(GetType(DevExpress.XtraEditors.LookUpEditBase).GetField("_list", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(occupation), DataGridView)
+            Application.DoEvents()
+            Assert.Equal({"AGRICULTURE"}, list.SelectedRows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
+            occupation.ClosePopup()
         Finally
             Close(screen, menu)
         End Try
