@@ -485,9 +485,9 @@ Public Class ClientMasterTests
     End Sub
 
     ''' <summary>A Branch login (through the service's host, started as BranchLoginTests starts it) opens the client
-    ''' master from its menu item, and its PAN check goes to the service's pancheckwithAPI, which answers what it
-    ''' reaches: with no PAN-service certificate or URL set, the client shows the check's failure. A new client is saved
-    ''' through the service too.</summary>
+    ''' master from its menu item, whose A/c type lists the account types, and its PAN check goes to the service's
+    ''' pancheckwithAPI, which answers what it reaches: with no PAN-service certificate or URL set, the client shows the
+    ''' check's failure. A new client is saved through the service too.</summary>
     <Fact>
     Public Sub BranchLoginOpensTheClientMasterAndItsPanCheckAsksTheService()
         Dim lcExe As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "005_CCMService", "host", "bin", New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory).Name, "bin", "CCMServiceHost.exe"))
@@ -532,6 +532,8 @@ Public Class ClientMasterTests
                     Assert.StartsWith("Err", reply)
                     Assert.Equal("ZENSATRO - PAN Verify", shown.Last())
                     Assert.Equal("", answer)
+                    ' The A/c type's list of account types comes through the service's GetDataTable.
+                    Assert.Equal(3, CInt(Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType").Properties.GetKeyValueByDisplayText("CDSL and Trading Client")))
                     ' The client's save goes through the service's procedure call, and the client found again shows its grids' rows.
                     Assert.Equal({"Client T22BR Saved Successfully"}, EnterNewClient(screen, "T22BR"))
                     Press(screen, Keys.Control Or Keys.E, "T22BR")
