@@ -707,19 +707,7 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             Controls.Add(_strip)
             _strip.SendToBack()
-            AddHandler MaskBox.TextChanged, Sub() Invalidate()
             OnPropertiesChanged()
-        End Sub
-
-        ''' <summary>With its text box hidden (HideTextEditor) the editor still shows its value, which is only picked, not typed:
-        ''' the client master's A/c type, found before New had shown its text box, stood blank.</summary>
-        Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            MyBase.OnPaint(e)
-            If Properties.TextEditStyle <> TextEditStyles.HideTextEditor Then Return
-            Dim box As New Rectangle(0, 0, Width - _strip.Width - 1, Height - 1)
-            e.Graphics.FillRectangle(If(Enabled, SystemBrushes.Window, SystemBrushes.Control), box)
-            e.Graphics.DrawRectangle(SystemPens.WindowFrame, box)
-            TextRenderer.DrawText(e.Graphics, MaskBox.Text, MaskBox.Font, box, If(Enabled, MaskBox.ForeColor, SystemColors.GrayText), TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine)
         End Sub
 
         Protected Overrides Function CreateProperties() As RepositoryItem

@@ -274,27 +274,6 @@ Public Class ClientMasterTests
         End Try
     End Sub
 
-    ''' <summary>A client found (Ctrl+E) as the screen's first job shows its A/c type in the box, whose look-up hides its
-    ''' text editor (HideTextEditor) until New shows it: the box, drawn, holds the type's text.</summary>
-    <Fact>
-    Public Sub ClientFoundFirstShowsItsAccountType()
-        LogIn()
-        Dim menu As New WindowsApplication1.frmMenu()
-        Dim shown As List(Of String) = Nothing
-        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
-        Try
-            Assert.Equal({"Browse : Client Master"}, Press(screen, Keys.Control Or Keys.E, "C2901"))
-            Dim acType = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType")
-            Assert.Equal("CDSL and Trading Client", acType.Text)
-            Using shot As New Drawing.Bitmap(acType.Width, acType.Height)
-                acType.DrawToBitmap(shot, New Drawing.Rectangle(0, 0, shot.Width, shot.Height))
-                Assert.True(Enumerable.Range(3, shot.Width - 30).Any(Function(x) Enumerable.Range(3, shot.Height - 6).Any(Function(y) shot.GetPixel(x, y).GetBrightness() < 0.8)))
-            End Using
-        Finally
-            Close(screen, menu)
-        End Try
-    End Sub
-
     ''' <summary>After New (Ctrl+N) the multi-firm tab's grid shows its columns, the firm and the client code; a click on
     ''' its new-item row under the firm column, after a firm's client code was entered, takes the firm next.</summary>
     <Fact>
