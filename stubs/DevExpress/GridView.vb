@@ -307,8 +307,12 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Focuses the shown column at this x of the grid, as a click on the new-item row edits the cell under it.</summary>
         Private Sub FocusColumnAt(x As Integer)
-            Dim hit = Dgv.Columns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c) Dgv.GetColumnDisplayRectangle(c.Index, False).Left <= x AndAlso x < Dgv.GetColumnDisplayRectangle(c.Index, False).Right)
-            If hit IsNot Nothing AndAlso ColumnOf(hit.Index) IsNot Nothing Then FocusedColumn = ColumnOf(hit.Index)
+            Dim hit = Dgv.Columns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c)
+                                                                                   Dim shown = Dgv.GetColumnDisplayRectangle(c.Index, False)
+                                                                                   Return shown.Left <= x AndAlso x < shown.Right
+                                                                               End Function)
+            Dim column = If(hit Is Nothing, Nothing, ColumnOf(hit.Index))
+            If column IsNot Nothing Then FocusedColumn = column
         End Sub
 
         Private Sub DropUntouchedRow()
