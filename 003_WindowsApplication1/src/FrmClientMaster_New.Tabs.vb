@@ -1,4 +1,4 @@
-' The client master's other tabs (CDSL, NSDL, KRA, FATCA, special, stock holding, Dalvezo, NORBENO, JV): their
+' The client master's other tabs (General Info, CDSL, NSDL, KRA, FATCA, special, stock holding, Dalvezo, NORBENO, JV): their
 ' fields, which the save and find of FrmClientMaster_New.Save.vb keep and show beside the client's main fields. The
 ' pieces that read and wrote them wait (their SQL is another program's or hidden): each tab's fields are kept as
 ' they stand, by their controls' names, through sp_saveclientmastertab and sp_clientmastertabs
@@ -8,7 +8,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class FrmClientMaster_New
     ''' <summary>The tabs whose fields are kept this way, of those the load shows (the hidden ones are other entities').</summary>
     Private Function KeptTabs() As IEnumerable(Of Control)
-        Return New Control() {loUsrCDSLDetails, loUsrNSDLDetails, loUsrKRADetails, loUsrFATCADet, loUsrSpecDetails, loUsrStockHolding,
+        Return New Control() {loUsrGenInfo, loUsrCDSLDetails, loUsrNSDLDetails, loUsrKRADetails, loUsrFATCADet, loUsrSpecDetails, loUsrStockHolding,
                 loUsrDalveZoDet, loUsrNORBENODetails, loUsrJVDetails}.Where(Function(t) CType(t.Parent, DevExpress.XtraTab.XtraTabPage).PageVisible)
     End Function
 

@@ -168,6 +168,7 @@ Public Class ClientMasterTests
         Field(screen, "loUsrGenInfo", "ctxtGenlastname").Text = "IYER"
         Field(screen, "loUsrGenInfo", "ctxtGenpan").Text = "AAAPI1234K"
         Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text = "9800000022"
+        Field(screen, "loUsrGenInfo", "ctxtGenpermline1").Text = "12 MG ROAD"
         Field(screen, "loUsrKRADetails", "ctxtfhkraapplno").Text = "KRA22"
         Field(screen, "loUsrFATCADet", "ctxtFatcaPlaceofBirth").Text = "PUNE"
         Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrLDDetails", "leldfirmname").EditValue = "F22"
@@ -213,6 +214,7 @@ Public Class ClientMasterTests
             Assert.Equal("T22NEW", Member(Of Control)(screen, "ctxtClientCode").Text)
             Assert.Equal("MEERA IYER", Member(Of Control)(screen, "ctxtclientname").Text)
             Assert.Equal("AAAPI1234K", Field(screen, "loUsrGenInfo", "ctxtGenpan").Text)
+            Assert.Equal("12 MG ROAD", Field(screen, "loUsrGenInfo", "ctxtGenpermline1").Text)
             Assert.Equal("KRA22", Field(screen, "loUsrKRADetails", "ctxtfhkraapplno").Text)
             Assert.Equal("PUNE", Field(screen, "loUsrFATCADet", "ctxtFatcaPlaceofBirth").Text)
             Assert.Equal("F22", Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrLDDetails", "leldfirmname").EditValue)
