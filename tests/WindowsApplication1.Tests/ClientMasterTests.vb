@@ -193,7 +193,7 @@ Public Class ClientMasterTests
     Private Shared Sub DeleteTestClients()
         LogIn()
         Dim execute = Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
-        For Each table In {"tblcldetails", "tblldcldetails", "tblcdslcldetails", "tblnsdlcldetails", "tblldclbankdetails", "tblldcldpdetails", "tblclmast"}
+        For Each table In {"tblccmkracldetails", "tblcldetails", "tblldcldetails", "tblcdslcldetails", "tblnsdlcldetails", "tblldclbankdetails", "tblldcldpdetails", "tblclmast"}
             execute.Invoke(Nothing, {"delete from " & table & " where ncommonclientnumber in (select ncommonclientnumber from tblclmast where cclientcode like 'T22%')"})
         Next
     End Sub
@@ -236,6 +236,38 @@ Public Class ClientMasterTests
             Assert.Same(Member(Of Object)(ld, "tabldbasicdetailsI"), Member(Of DevExpress.XtraLayout.TabbedGroup)(ld, "tabpageLD").SelectedTabPage)
         Finally
             Close(screen, menu)
+            DeleteTestClients()
+        End Try
+    End Sub
+
+    ''' <summary>A client saved through the client master (Ctrl+S) is taken by Upload And View Documents: its code
+    ''' brings its name and the documents its KRA category is offered.</summary>
+    <Fact>
+    Public Sub SavedClientIsTakenByUploadDocuments()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Dim upload As Form = Nothing
+        Try
+            Press(screen, Keys.Control Or Keys.N)
+            Dim acType = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType")
+            acType.EditValue = acType.Properties.GetKeyValueByDisplayText("Trading Client")
+            Member(Of Control)(screen, "ctxtClientCode").Text = "T22UPL"
+            Field(screen, "loUsrGenInfo", "ctxtGenfirstname").Text = "MEERA"
+            Field(screen, "loUsrGenInfo", "ctxtGenlastname").Text = "IYER"
+            Assert.Equal({"Client T22UPL Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            LoginTests.Answering(Sub() screen.Close())
+            upload = OpenFromMenu(menu, "mnuUploadDocuments", shown)
+            Member(Of Control)(upload, "ctxtClientCode").Text = "T22UPL"
+            Dim validated = upload.GetType().GetMethod("ctxtClientCode_Validated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Assert.Empty(LoginTests.Answering(Sub() validated.Invoke(upload, {Nothing, EventArgs.Empty})))
+            Assert.Equal("MEERA IYER", Member(Of Control)(upload, "ctxtClientName").Text.Trim())
+            Member(Of DevExpress.XtraEditors.LookUpEdit)(upload, "leDocId").EditValue = "1"
+            Assert.Equal("PAN CARD", Member(Of Control)(upload, "leDocId").Text)
+        Finally
+            upload?.Dispose()
+            Close(Nothing, menu)
             DeleteTestClients()
         End Try
     End Sub
