@@ -229,6 +229,8 @@ BEGIN
   DELETE FROM zensatro.tblldclexchsettings WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblldclexchbase WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblldclcommodityitems WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblccmkracldetails WHERE ncommonclientnumber = n;
+  DELETE FROM zensatro.tblclmasttabfields WHERE upper(cclientcode) = upper(icclientcode);
   DELETE FROM zensatro.tblclmast WHERE ncommonclientnumber = n;
   oresult := '99Client ' || icclientcode || ' Deleted Successfully';
 END $$;
