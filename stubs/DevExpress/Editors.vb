@@ -1066,7 +1066,9 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overrides Function CreatePopupControl() As Control
-            Dim list As New ListBox With {.Width = Math.Max(Width, 80), .IntegralHeight = False, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+            ' In the editor's font, which its height is measured in: drawn in the drop-down's larger one, a list of one item was
+            ' shorter than its item, and Mono's ListBox ended the program on a click in it (Mail Merge Master's sub category).
+            Dim list As New ListBox With {.Width = Math.Max(Width, 80), .IntegralHeight = False, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .Font = Font}
             For Each it In Properties.Items
                 list.Items.Add(it)
             Next

@@ -41,7 +41,12 @@ Public Class MailMergeTests
             Dim list = CType(OtherMastersTests.Member(Of DevExpress.XtraGrid.GridControl)(screen, "grConMailingList").DataSource, DataTable)
             Assert.Contains(list.Rows.Cast(Of DataRow), Function(r) CStr(r("subletter")) = "WELCOME")
 
-            subLetter.EditValue = "WELCOME"
+            ' The sub category's one item, clicked in its list, is the one changed.
+            subLetter.ShowPopup()
+            Dim drop = CType(GetType(DevExpress.XtraEditors.PopupBaseEdit).GetField("_drop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(subLetter), ToolStripDropDown)
+            OtherMastersTests.ClickIn(CType(drop.Items.Cast(Of ToolStripControlHost).Single().Control, ListBox))
+            Application.DoEvents()
+            Assert.Equal("WELCOME", subLetter.Text)
             desc.Text = "Welcome letter, second"
             OtherMastersTests.Press(screen, "CmdSave")
             saved = OtherMastersTests.Rows("select letterdesc from mailmergeletters where lettername = :a", "DOCUMENT TYPE 3").Rows
