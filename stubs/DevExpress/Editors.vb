@@ -654,6 +654,14 @@ Namespace DevExpress.XtraEditors
                 Return TryCast(Parent, TextEdit)
             End Get
         End Property
+
+        ''' <summary>As on Windows, where a double click is two clicks on one box, a click on a box without the focus is a click:
+        ''' Mono's X11 layer took a quick click on another box, at the same point of it as the click before (boxes of one size
+        ''' one under the other), for a double click, which focuses nothing, so the typing went into the box before.</summary>
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            If m.Msg = &H203 AndAlso Not Focused Then m.Msg = &H201
+            MyBase.WndProc(m)
+        End Sub
     End Class
 
     ''' <summary>A multi-line text editor.</summary>

@@ -398,6 +398,11 @@ Partial Public Class CdslNsdlMastersTests
         Try
             Dim screen = opened.Screen
             Press(screen, "Add")
+            ' A quick click on a box at the point of the box clicked before comes from Mono's X11 layer as a double click: the
+            ' cursor goes into the box clicked.
+            Dim caption = OtherMastersTests.Member(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtPwdCaption").MaskBox
+            GetType(Control).GetMethod("WndProc", Any).Invoke(caption, {Message.Create(caption.Handle, &H203, New IntPtr(1), New IntPtr(5 Or (5 << 16)))})
+            Assert.True(caption.Focused)
             For Each f In {"ntxtProvider=77", "ctxtLink=http://127.0.0.1/sms", "ctxtSender=CCMDP", "ctxtUserIdCaption=user", "ctxtUserId=ccm",
                            "ctxtPwdCaption=pass", "ctxtPwd=secret", "ctxtPhoneNoCaption=to", "ctxtMessageCaption=text", "ctxtFlashCaption=flash"}
                 OtherMastersTests.Type(screen, f.Split("="c)(0), f.Substring(f.IndexOf("="c) + 1))
