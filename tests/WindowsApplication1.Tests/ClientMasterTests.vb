@@ -192,7 +192,7 @@ Public Class ClientMasterTests
     Private Shared Sub DeleteTestClients()
         LogIn()
         Dim execute = Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
-        For Each table In {"tblcldetails", "tblldcldetails", "tblcdslcldetails", "tblnsdlcldetails", "tblldclbankdetails", "tblldcldpdetails", "tblclmast"}
+        For Each table In {"tblauditclmast", "tblcldetails", "tblldcldetails", "tblcdslcldetails", "tblnsdlcldetails", "tblldclbankdetails", "tblldcldpdetails", "tblclmast"}
             execute.Invoke(Nothing, {"delete from " & table & " where ncommonclientnumber in (select ncommonclientnumber from tblclmast where cclientcode like 'T22%')"})
         Next
     End Sub
@@ -364,8 +364,11 @@ Public Class ClientMasterTests
             Assert.Equal({"Browse : Client Master"}, Press(screen, Keys.Control Or Keys.E, "T22MOD"))
             Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text = "9811111122"
             Field(screen, "loUsrLDDetails", "ctxtldbranchcode").Text = "BR23"
+            Field(screen, "loUsrGenInfo", "ctxtGenlastname").Text = "IYENGAR"
             AddRow(screen, "loUsrMultiFirm", "grVwMultifirmDetails", "LD_FIRMNAME", "F24", "CTXTMFBROKERCODE", "T22MODC")
             Assert.Equal({"Client T22MOD Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            ' The name's change is kept for Client Wise Audit (TBLAUDITCLMAST) with its user.
+            Assert.Equal("MEERA IYER/MEERA IYENGAR/CCMADMIN", OtherMastersTests.Rows("select coldclientname || '/' || cnewclientname || '/' || cusername from tblauditclmast join tblclmast using (ncommonclientnumber) where cclientcode = 'T22MOD'").Rows(0)(0))
             Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text = ""
             Press(screen, Keys.Control Or Keys.E, "T22MOD")
             Assert.Equal("9811111122", Field(screen, "loUsrGenInfo", "ctxtGenmobileno").Text)
