@@ -10,3 +10,10 @@ BEGIN
 END $$;
 CREATE TRIGGER tblclmast_audit AFTER UPDATE OF cclientname ON zensatro.tblclmast
   FOR EACH ROW WHEN (OLD.cclientname <> NEW.cclientname) EXECUTE FUNCTION zensatro.tblclmast_audit();
+
+-- FATCA Details Export's "Only Unexported Client" (frmFatcaDetailsExport.7.2) reads the other exchanges' UCC export
+-- flags beside db/129's BSE and NSE ones.
+ALTER TABLE zensatro.tblldcldetails ADD COLUMN IF NOT EXISTS cmcxuccexport varchar(1),
+    ADD COLUMN IF NOT EXISTS cncdxuccexport varchar(1), ADD COLUMN IF NOT EXISTS cnsecuruccexport varchar(1),
+    ADD COLUMN IF NOT EXISTS cmcxcuruccexport varchar(1), ADD COLUMN IF NOT EXISTS cicexuccexport varchar(1),
+    ADD COLUMN IF NOT EXISTS cmcxspotuccexport varchar(1), ADD COLUMN IF NOT EXISTS cmcxcashuccexport varchar(1);

@@ -310,6 +310,7 @@ Public Class FileImportTests
         Try
             Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lefirm").EditValue = "1"
             Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkEditEntireDt").Checked = True
+            Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkonlyunexpclient").Checked = True
             Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFatcaExport")
             Dim listed = Function() Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "Client Code"))).ToList()
             Assert.Empty(OtherMastersTests.Click(screen, "Refresh"))
