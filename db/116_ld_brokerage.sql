@@ -86,7 +86,7 @@ BEGIN
   IF i4 <> 'D' THEN
     INSERT INTO zensatro.tbloptionbroker VALUES (i1, i2, i3, i4, i5, i6, i7, i8, i9, i10, i11);
   END IF;
-  oresult := '99|' || i5;
+  oresult := '99|' || coalesce(i5, '');
 END $$;
 
 -- Turnover brokerage (InitiateCommand "CALL SP_SET_CM_TURNOVERSLAB_TEMP(...)", whose list repeats the call first):
@@ -105,7 +105,7 @@ BEGIN
   IF i4 <> 'D' THEN
     INSERT INTO zensatro.tblcmturnoverslab VALUES (i2, i3, i4, i5, i6, i7, i8, i9, i10, i11, i12, i13, i14, i15, i16, i17, i18);
   END IF;
-  oresult := '99;' || i5;
+  oresult := '99;' || coalesce(i5, '');
 END $$;
 
 -- Terminal brokerage (LdError "DisplayDesktopTerminalBrok", whose list names the command first; its default comes
@@ -142,7 +142,7 @@ BEGIN
   IF i4 <> 'D' THEN
     INSERT INTO zensatro.tbldefinebroker VALUES (i1, i2, i3, i4, i5, i6, i7, i8, i9, i10, i11, i12, i13, i14, i15, i16, i17, i18, i19, i20, i21, i22, i23);
   END IF;
-  oresult := '99|' || i5;
+  oresult := '99|' || coalesce(i5, '');
 END $$;
 -- Its code check (CheckCodeExist) reads the code column of the table its period mapping names, both BrokCode:
 -- the codes the save keeps.

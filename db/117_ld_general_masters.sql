@@ -160,12 +160,12 @@ BEGIN
                     n%2$spincode = $7, c%2$sstate = $8, c%2$scountry = $9 WHERE c%2$scode = $1', t, p_kind)
       USING p_code, p_name, p_add1, p_add2, p_add3, p_city, nullif(trim(p_pincode), '')::numeric, p_state, p_country;
     GET DIAGNOSTICS n = ROW_COUNT;
-    IF n = 0 THEN RETURN 'ORA-20001: ' || initcap(p_kind) || ' Code ' || p_code || ' does not exist.'; END IF;
+    IF n = 0 THEN RETURN 'ORA-20001: ' || initcap(p_kind) || ' Code ' || coalesce(p_code, '') || ' does not exist.'; END IF;
     RETURN '99~Updated Successfully.';
   ELSIF p_uact = 'D' THEN
     EXECUTE format('DELETE FROM ldbo.%I WHERE c%scode = $1 AND cfirmnumber = ANY ($2)', t, p_kind) USING p_code, firms;
     GET DIAGNOSTICS n = ROW_COUNT;
-    IF n = 0 THEN RETURN 'ORA-20001: ' || initcap(p_kind) || ' Code ' || p_code || ' does not exist in the selected firms.'; END IF;
+    IF n = 0 THEN RETURN 'ORA-20001: ' || initcap(p_kind) || ' Code ' || coalesce(p_code, '') || ' does not exist in the selected firms.'; END IF;
     RETURN '99~Deleted Successfully.';
   END IF;
   RETURN 'ORA-20001: Unknown action ' || coalesce(p_uact, '');
@@ -219,11 +219,11 @@ BEGIN
     UPDATE ldbo.tblzonalmaster SET czoname = iczonalname, caddress1 = icaddress1, caddress2 = icaddress2, caddress3 = icaddress3
       WHERE czocode = iczonalcode;
     GET DIAGNOSTICS n = ROW_COUNT;
-    oresult := CASE WHEN n = 0 THEN 'ORA-20001: Zonal Code ' || iczonalcode || ' does not exist.' ELSE '99~Updated Successfully.' END;
+    oresult := CASE WHEN n = 0 THEN 'ORA-20001: Zonal Code ' || coalesce(iczonalcode, '') || ' does not exist.' ELSE '99~Updated Successfully.' END;
   ELSIF icuact = 'D' THEN
     DELETE FROM ldbo.tblzonalmaster WHERE czocode = iczonalcode AND cfirmnumber = ANY (firms);
     GET DIAGNOSTICS n = ROW_COUNT;
-    oresult := CASE WHEN n = 0 THEN 'ORA-20001: Zonal Code ' || iczonalcode || ' does not exist in the selected firms.' ELSE '99~Deleted Successfully.' END;
+    oresult := CASE WHEN n = 0 THEN 'ORA-20001: Zonal Code ' || coalesce(iczonalcode, '') || ' does not exist in the selected firms.' ELSE '99~Deleted Successfully.' END;
   ELSE
     oresult := 'ORA-20001: Unknown action ' || coalesce(icuact, '');
   END IF;

@@ -156,7 +156,7 @@ BEGIN
     UPDATE zensatro.tblclmast SET daccountopendon = current_date, cclientstatus = 'A', cmaker = icuser
       WHERE ncommonclientnumber = n;
   ELSIF n IS NULL THEN
-    oresult := '01No client of code ' || icclientcode; RETURN;
+    oresult := '01No client of code ' || coalesce(icclientcode, ''); RETURN;
   END IF;
   UPDATE zensatro.tblclmast SET cclientname = lcname, naccounttype = nullif(icaccounttype, '')::integer WHERE ncommonclientnumber = n;
   UPDATE zensatro.tblcldetails SET cfirstname = icfirstname, cmiddlename = icmiddlename, clastname = iclastname,
@@ -206,7 +206,7 @@ BEGIN
   DELETE FROM zensatro.tblldclcommodityitems WHERE ncommonclientnumber = n;
   INSERT INTO zensatro.tblldclcommodityitems SELECT n, c[1], c[2], c[3]
     FROM unnest(string_to_array(iccommodities, E'\n')) r, string_to_array(r, E'\t') c WHERE replace(r, E'\t', '') <> '';
-  oresult := '99Client ' || icclientcode || ' Saved Successfully';
+  oresult := '99Client ' || coalesce(icclientcode, '') || ' Saved Successfully';
 END $$;
 
 CREATE PROCEDURE zensatro.sp_deleteclientmaster(OUT oresult varchar, icclientcode varchar)
@@ -215,7 +215,7 @@ DECLARE
   n numeric;
 BEGIN
   SELECT ncommonclientnumber INTO n FROM zensatro.tblclmast WHERE upper(cclientcode) = upper(icclientcode);
-  IF n IS NULL THEN oresult := '01No client of code ' || icclientcode; RETURN; END IF;
+  IF n IS NULL THEN oresult := '01No client of code ' || coalesce(icclientcode, ''); RETURN; END IF;
   DELETE FROM zensatro.tblcldetails WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblldcldetails WHERE ncommonclientnumber = n;
   DELETE FROM zensatro.tblcdslcldetails WHERE ncommonclientnumber = n;

@@ -342,7 +342,7 @@ BEGIN
     n := n + 1;
   END LOOP;
   IF n = 0 THEN oresult := '98Error: the plan has no scrip'; RETURN; END IF;
-  oresult := '99SIP Ref No ' || insiprefno || CASE WHEN upper(iuact) = 'I' THEN ' Saved' ELSE ' Updated' END || ' Successfully';
+  oresult := '99SIP Ref No ' || coalesce(insiprefno::text, '') || CASE WHEN upper(iuact) = 'I' THEN ' Saved' ELSE ' Updated' END || ' Successfully';
 END $$;
 
 -- Remisier details (frmRemisierDetails): a remisier or authorised person with its branch head, parent branch, their

@@ -43,14 +43,14 @@ BEGIN
         nbankaccounttype, cifsccode, cbankmicrcode, crtgsname, cpoagiven, nproductcode, cdefaultmode)
       VALUES (n, lcfirm, ibankcode, ibankname, iacctno, nullif(iaccttype, '')::integer, iifsc, imicr, inameasperbank,
         ipoaflag, nullif(iproduct, '')::numeric, idefaultmode);
-    oresult := 'OKBank A/c ' || iacctno || ' added'; RETURN;
+    oresult := 'OKBank A/c ' || coalesce(iacctno, '') || ' added'; RETURN;
   ELSIF trim(istate) = 'E' THEN
     UPDATE zensatro.tblldclbankdetails SET nbankaccounttype = nullif(iaccttype, '')::integer,
         cifsccode = iifsc, cbankmicrcode = imicr, crtgsname = inameasperbank, cpoagiven = ipoaflag,
         nproductcode = nullif(iproduct, '')::numeric, cdefaultmode = idefaultmode
       WHERE ncommonclientnumber = n AND cbankcode = ibankcode AND cbankaccountnumber = iacctno;
-    IF NOT FOUND THEN oresult := 'NONo Bank A/c ' || iacctno || ' of this bank for the client'; RETURN; END IF;
-    oresult := 'OKBank A/c ' || iacctno || ' changed'; RETURN;
+    IF NOT FOUND THEN oresult := 'NONo Bank A/c ' || coalesce(iacctno, '') || ' of this bank for the client'; RETURN; END IF;
+    oresult := 'OKBank A/c ' || coalesce(iacctno, '') || ' changed'; RETURN;
   END IF;
   oresult := 'NONeither Add nor Edit';
 END $$;

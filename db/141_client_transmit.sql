@@ -132,7 +132,7 @@ BEGIN
     WHERE d.ncommonclientnumber = m.ncommonclientnumber AND m.nnsdlbatchno = inbatchno AND d.cdpid = icdpid
       AND d.cclientboid = '        ';
   ELSE
-    oresult := '01' || icoption || ' batches are not re-initialized here';
+    oresult := '01' || coalesce(icoption, '') || ' batches are not re-initialized here';
     RETURN;
   END IF;
   GET DIAGNOSTICS n = ROW_COUNT;

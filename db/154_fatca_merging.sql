@@ -91,11 +91,11 @@ BEGIN
   lnold := icoldcommonclientcode::numeric;
   lnnew := icnewcommonclientcode::numeric;
   IF (SELECT count(*) FROM zensatro.tblcldetails WHERE ncommonclientnumber IN (lnold, lnnew) AND cpannumber = icpannumber) < 2 THEN
-    oresult := '01Both accounts must have PAN ' || icpannumber;
+    oresult := '01Both accounts must have PAN ' || coalesce(icpannumber, '');
     RETURN;
   END IF;
   IF NOT EXISTS (SELECT 1 FROM zensatro.tblldcldetails WHERE ncommonclientnumber = lnold AND cfirmnumber = icfirmnumber) THEN
-    oresult := '01Account ' || lnold || ' has no trading account in firm ' || icfirmnumber;
+    oresult := '01Account ' || lnold || ' has no trading account in firm ' || coalesce(icfirmnumber, '');
     RETURN;
   END IF;
   IF EXISTS (SELECT 1 FROM zensatro.tblldcldetails WHERE ncommonclientnumber = lnnew AND cfirmnumber = icfirmnumber) THEN
@@ -123,7 +123,7 @@ BEGIN
    WHERE nnewcommonclientnumber::varchar = trim(iccommonclientno) AND cpannumber = icpannumber AND cfirmnumber = icfirmnumber
    ORDER BY dmergedate DESC LIMIT 1;
   IF NOT FOUND THEN
-    oresult := '01Account ' || iccommonclientno || ' has no merge to split in firm ' || icfirmnumber;
+    oresult := '01Account ' || coalesce(iccommonclientno, '') || ' has no merge to split in firm ' || coalesce(icfirmnumber, '');
     RETURN;
   END IF;
   UPDATE zensatro.tblldcldetails SET ncommonclientnumber = m.noldcommonclientnumber

@@ -64,13 +64,17 @@ Partial Public Class ClientModificationTests
             Assert.Equal({"Are you sure to cancel"}, AdminUtilitiesTests.AnsweringYes(Sub() f.GetType().GetMethod("frmBankDetailMaster_KeyDown", InstAny).Invoke(f, {f, New KeyEventArgs(Keys.Escape)})))
             Assert.False(CType(ctl("ctxtldbankacno"), Control).Enabled)
             Assert.Equal("50100012345", ctl("ctxtldbankacno").Text)
+            ' An account with a blank Ac. No. is added with the procedure's answer.
+            toolbar("Add")
+            ctl("leldBankName").EditValue = "ICIC"
+            Assert.Contains("Bank A/c  added", toolbar("Save"))
 
             ' Close asks and, on Yes, closes the screen and gives the menu item back.
             Assert.Equal({"Do you want to close this form?"}, toolbar("Close"))
             Assert.True(f.IsDisposed)
             Assert.True(button.Enabled)
         Finally
-            ReportsTests.Execute("DELETE FROM zensatro.tblldclbankdetails WHERE cbankcode = 'ICIC' AND cbankaccountnumber = '00012345678'")
+            ReportsTests.Execute("DELETE FROM zensatro.tblldclbankdetails WHERE cbankcode = 'ICIC' AND coalesce(cbankaccountnumber, '00012345678') = '00012345678'")
             ReportsTests.Execute("UPDATE zensatro.tblldclbankdetails SET cifsccode = 'HDFC0000001' WHERE cbankaccountnumber = '50100012345'")
             For Each x In menu.MdiChildren
                 x.Dispose()
