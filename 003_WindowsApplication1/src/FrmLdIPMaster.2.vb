@@ -358,7 +358,7 @@ Public Class FrmLdIPMaster
 
 
                     Next
-                    WaitForm.Instance("Loading...") = True
+                    WaitForm.Instance = False
                     ' The text before the first "~", minus its two-character code, is the message
                     ' shown on failure.
                     lsepara = Split(gstrError, "~")

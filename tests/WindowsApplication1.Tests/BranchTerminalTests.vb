@@ -139,7 +139,7 @@ Public Class BranchTerminalTests
     Private Shared Sub SavedListedAndDeleted(item As String, box As String, code As String, list As String)
         Dim menu As New WindowsApplication1.frmMenu()
         Dim screen As Form = Nothing
-        Dim listed As New List(Of String), afterDelete As New List(Of String)
+        Dim listed As New List(Of String), afterDelete As New List(Of String), waiting As Boolean
         Dim shown = AnsweringYes(Sub()
                                      menu.Show()
                                      screen = OpenFromMenu(menu, item)
@@ -148,6 +148,7 @@ Public Class BranchTerminalTests
                                      Dim firms = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFirmDetails")
                                      firms.SetRowCellValue(0, "SEL", 1)
                                      Toolbar(screen, "Save")
+                                     waiting = Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Any(Function(w) w.Visible)
                                      Dim codes = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, list)
                                      For r = 0 To codes.RowCount - 1
                                          listed.Add(CStr(codes.GetRowCellValue(r, codes.Columns(1))))
@@ -163,6 +164,7 @@ Public Class BranchTerminalTests
                                      menu.Hide()
                                  End Sub)
         Assert.Contains(code, listed)
+        Assert.False(waiting)
         Assert.DoesNotContain(code, afterDelete)
         Assert.True(shown.Where(Function(m) m.EndsWith("Record Saved Successfully")).Count() = 1, String.Join(vbLf, shown))
         Assert.True(shown.Where(Function(m) m.EndsWith("Record Deleted Successfully")).Count() = 1, String.Join(vbLf, shown))
