@@ -148,7 +148,7 @@ Public Class BranchTerminalTests
                                      Dim firms = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwFirmDetails")
                                      firms.SetRowCellValue(0, "SEL", 1)
                                      Toolbar(screen, "Save")
-                                     waiting = Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Any(Function(w) w.Visible)
+                                     waiting = Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Any(Function(w) w.Visible AndAlso w.Caption = "Loading...")
                                      Dim codes = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, list)
                                      For r = 0 To codes.RowCount - 1
                                          listed.Add(CStr(codes.GetRowCellValue(r, codes.Columns(1))))
