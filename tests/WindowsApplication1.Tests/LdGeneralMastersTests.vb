@@ -91,6 +91,18 @@ Public Class LdGeneralMastersTests
                                        GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(grid.Controls.OfType(Of DataGridView)().Single(), {EventArgs.Empty})
                                        Continue For
                                    End If
+                                   If f.GetType().Name = "frmCommonSearch" Then
+                                       ' The Find window: reply is the field's caption and the start typed ("LD-CourierName=ravi"); Go, and the first row found is double-clicked.
+                                       Field(f, "leSearchFiled").Text = reply.Split("="c)(0)
+                                       Field(f, "ctxtSreachText").Text = reply.Split("="c)(1)
+                                       Field(f, "cmdGo").PerformClick()
+                                       Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Field(f, "grvwSearch")
+                                       shown.Add(f.Text & ": " & view.RowCount)
+                                       If view.RowCount = 0 Then f.Close() : Continue For
+                                       view.FocusedRowHandle = 0
+                                       GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(view.GridControl.Controls.OfType(Of DataGridView)().Single(), {EventArgs.Empty})
+                                       Continue For
+                                   End If
                                    If f.GetType().Name = "FrmSpreadSheet" Then
                                        Dim sheet As DevExpress.Spreadsheet.Worksheet = CType(Field(f, "SpreadsheetCtrl"), DevExpress.XtraSpreadsheet.SpreadsheetControl).ActiveWorksheet
                                        shown.Add(f.Text & ": " & String.Join("|", From r In Enumerable.Range(1, 20) From c In "ABCDEF" Select CStr(sheet.Cells(c & r).Value)))
@@ -319,6 +331,10 @@ Public Class LdGeneralMastersTests
             ' Find it again through Browse, change its name and delete it.
             Field(screen, "ctxtName").Text = ""
             Assert.Contains(Click(screen, "Browse", "I01"), Function(m) m.EndsWith(kind & ": I01"))
+            Assert.Equal("Ravi " & kind, Field(screen, "ctxtName").Text)
+            ' And through Find: the start of its name typed, Go, its row (one a firm) picked.
+            Field(screen, "ctxtName").Text = ""
+            Assert.Contains(Click(screen, "Find", "LD-" & If(kind = "Analyst", kind, "Courier") & "Name=ravi"), Function(m) m.EndsWith(": 2"))
             Assert.Equal("Ravi " & kind, Field(screen, "ctxtName").Text)
             Click(screen, "Edit", "OK")
             Field(screen, "ctxtName").Text = "Ravi K " & kind
