@@ -33,6 +33,8 @@ Partial Class frmCommonSearch
             leSerachType.Properties.ShowHeader = False
             leSerachType.Properties.DataSource = ldtTypes
             leSerachType.ItemIndex = 0
+            ' The rows are only read: a double-click picks one instead of opening its cell.
+            grvwSearch.OptionsBehavior.Editable = False
         Catch ex As Exception
             CommonFunctions.fHandelException(ex, Me)
         End Try
@@ -54,8 +56,6 @@ Partial Class frmCommonSearch
             dtResult = LD_DataTable(lcSql & OrderBy, gcUserId, gcUserPass, gcDataString(0), lcErrorString)
             grConSearch.DataSource = dtResult
             If dtResult Is Nothing Then Exit Sub
-            ' The rows are only read: a double-click picks one instead of opening its cell.
-            grvwSearch.OptionsBehavior.Editable = False
 
             ' Widths ("100,200") and captions ("Code,Name") in column order, where the caller gives them.
             If pcColWidth <> "" Then
