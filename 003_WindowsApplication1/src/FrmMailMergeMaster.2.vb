@@ -41,12 +41,20 @@ Partial Public Class FrmMailMergeMaster
     Friend WithEvents cTxtLetterDesc As DevExpress.XtraEditors.TextEdit
     Friend WithEvents templateRichEditControl As DevExpress.XtraRichEdit.RichEditControl
     Friend WithEvents rchtxtEmailBody As DevExpress.XtraRichEdit.RichEditControl
+    Friend WithEvents CmdExit As DevExpress.XtraEditors.SimpleButton
 
     Private Sub FrmMailMergeMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The form closes only once canClose is True; every other close attempt, including the
-        ' window's close button, is cancelled here.
+        ' The form closes only once canClose is True, which only a confirmed Exit sets; every other
+        ' close attempt, including the window's close button, is cancelled here.
         If (canClose = False) Then
             e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub CmdExit_Click(sender As Object, e As EventArgs) Handles CmdExit.Click
+        If XtraMessageBox.Show("Are you sure [Close] this form?", Me.Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then
+            canClose = True
+            MyBase.Close()
         End If
     End Sub
 

@@ -65,6 +65,20 @@ Public Class MailMergeTests
         End Try
     End Sub
 
+    ''' <summary>Mail Merge Master: its Exit, on Yes, closes it, so it no longer stops the menu's own exit.</summary>
+    <Fact>
+    Public Sub MailMergeMasterClosesByItsExit()
+        Dim opened = OtherMastersTests.Opened("mnuMailMergeMaster", "FrmMailMergeMaster")
+        Dim menu = opened.Screen.MdiParent
+        Try
+            Assert.Equal({"Are you sure [Close] this form?"}, OtherMastersTests.Press(opened.Screen, "CmdExit"))
+            Assert.True(opened.Screen.IsDisposed)
+            Assert.DoesNotContain(menu.MdiChildren, Function(f) TypeOf f Is WindowsApplication1.FrmMailMergeMaster)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>Mail Merge Letter opens the rich-edit mail merge from its menu item, its letter list with the
     ''' designer's two names.</summary>
     <Fact>
