@@ -28,17 +28,19 @@ ALTER TABLE zensatro.tblfranking ADD COLUMN IF NOT EXISTS dreceiveddate date, AD
     ADD COLUMN IF NOT EXISTS dagrementdate date, ADD COLUMN IF NOT EXISTS cuser varchar(4000);
 
 -- A client verified through the client master and waiting for transmission (form status V), and one unverified,
--- modified and verified again (form status U) for retransmission, and an active client whose code is changed.
+-- modified and verified again (form status U) for retransmission (two), and an active client whose code is changed.
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus, cformstatus,
     crestricttransmit, cmaker, cchecker, dverifydate, dmodifieddate) VALUES
 (1411, 'TR1411', 'MEERA KULKARNI', 1, 'V', 'V', 'N', 'CCMADMIN', 'CCMADMIN', current_date, current_date),
 (1412, 'TR1412', 'ROHAN PATIL', 1, 'V', 'U', 'N', 'CCMADMIN', 'CCMADMIN', current_date, current_date),
+(1417, 'TR1417', 'ASHA NAIK', 1, 'V', 'U', 'N', 'CCMADMIN', 'CCMADMIN', current_date, current_date),
 (1413, 'EC1413', 'SUNIL MORE', 1, 'A', 'V', 'N', 'CCMADMIN', 'CCMADMIN', current_date, current_date);
 INSERT INTO zensatro.tblldcldetails (ncommonclientnumber, cbranchcode, cfirmnumber, cowncode, cterminalid) VALUES
-(1411, 'HO', '', 'TR1411', 'T1'), (1412, 'HO', '', 'TR1412', 'T1'), (1413, 'HO', '', 'EC1413', 'T1');
+(1411, 'HO', '', 'TR1411', 'T1'), (1412, 'HO', '', 'TR1412', 'T1'), (1413, 'HO', '', 'EC1413', 'T1'),
+(1417, 'HO', '', 'TR1417', 'T1');
 
--- Transmit (iuact A) and retransmit (U): the screen's file of clients (code, name, ...), sent into the database's
--- import folder, is read back line by line; each verified client it names is marked transmitted.
+-- Transmit (iuact A) and retransmit (U): the screen's file of clients (code, name, tick CCHK1, ...), sent into the
+-- database's import folder, is read back line by line; each verified client it names ticked (1) is marked transmitted.
 CREATE SCHEMA IF NOT EXISTS pk_transmitld;
 GRANT USAGE ON SCHEMA pk_transmitld TO dba;
 CREATE PROCEDURE pk_transmitld.sp_transmit(OUT oresult varchar, iuact varchar, icldconnection varchar,
@@ -52,7 +54,7 @@ BEGIN
   FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
     UPDATE zensatro.tblclmast SET cclientstatus = 'T', ctransmittedby = upper(ictransmittedby),
         dtransmitdate = localtimestamp, dfirsttransmitdate = coalesce(dfirsttransmitdate, localtimestamp)
-    WHERE cclientcode = btrim(r[1]) AND cclientstatus = 'V';
+    WHERE cclientcode = btrim(r[1]) AND btrim(r[3]) = '1' AND cclientstatus = 'V';
     GET DIAGNOSTICS k = ROW_COUNT;
     n := n + k;
   END LOOP;
@@ -141,8 +143,8 @@ END $$;
 
 -- The transmit packages of the other account types, which the transmit and retransmit saves pick by the account type
 -- and the depositories' third-party flags (same parameters as PK_TRANSMITLD's): each reads the screen's file back and
--- marks the verified clients it names transmitted, in the client master and in the details of each depository its
--- name holds.
+-- marks the ticked (1) verified clients it names transmitted, in the client master and in the details of each
+-- depository its name holds.
 CREATE FUNCTION zensatro.transmit_clients(iuact varchar, icfilename varchar, icfiledir varchar, ictransmittedby varchar,
     bcdsl boolean, bnsdl boolean) RETURNS varchar
 LANGUAGE plpgsql SECURITY DEFINER AS $$
@@ -151,7 +153,7 @@ BEGIN
   FOR r IN SELECT * FROM zensatro.read_import_file(icfiledir, icfilename) LOOP
     UPDATE zensatro.tblclmast SET cclientstatus = 'T', ctransmittedby = upper(ictransmittedby),
         dtransmitdate = localtimestamp, dfirsttransmitdate = coalesce(dfirsttransmitdate, localtimestamp)
-    WHERE cclientcode = btrim(r[1]) AND cclientstatus = 'V' RETURNING ncommonclientnumber INTO k;
+    WHERE cclientcode = btrim(r[1]) AND btrim(r[3]) = '1' AND cclientstatus = 'V' RETURNING ncommonclientnumber INTO k;
     CONTINUE WHEN k IS NULL;
     n := n + 1;
     IF bcdsl THEN UPDATE zensatro.tblcdslcldetails SET ccdslstatus = 'T' WHERE ncommonclientnumber = k; END IF;

@@ -80,24 +80,34 @@ Public Class TransmitTests
         End Try
     End Sub
 
-    ''' <summary>Retransmit: the re-verified client is listed, its file sent and read back, and it is transmitted again.</summary>
+    ''' <summary>
+    ''' Retransmit: of the two re-verified clients listed, the one ticked by a click in its cell is counted, its file (every
+    ''' listed client with its tick) sent and read back, and it alone is transmitted again.
+    ''' </summary>
     <Fact>
-    Public Sub ReverifiedClientIsRetransmitted()
+    Public Sub TickedReverifiedClientIsRetransmitted()
         Dim opened = OtherMastersTests.Opened("mnuClientRetransmit", "frmClientReTransmit")
         Dim screen = opened.Screen
         Try
             ChooseAccountType(screen, 1)
             OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
             Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwReTransmit")
-            Assert.True(grid.LocateByValue("CCLIENTCODE", "TR1412") >= 0)
+            Assert.True(grid.LocateByValue("CCLIENTCODE", "TR1417") >= 0)
+            Dim shown = grid.GridControl.Controls.OfType(Of DataGridView)().Single()
+            Dim cell = shown.Rows(grid.LocateByValue("CCLIENTCODE", "TR1412")).Cells.Cast(Of DataGridViewCell)().Single(Function(c) c.OwningColumn.DataPropertyName = "CCHK1")
+            Dim box = shown.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
+            For Each stage In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+                GetType(DataGridView).GetMethod(stage, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(shown, {New MouseEventArgs(MouseButtons.Left, 1, box.Right - 3, box.Top + box.Height \ 2, 0)})
+            Next
+            Assert.Equal("Records Transmitted   1", Member(Of Control)(screen, "lblRecordsTransmitted").Text)
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
                 Dim saved = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
                 Assert.Contains(ftp.Received, Function(f) f.StartsWith("ReTransmit"))
-                Assert.Contains(saved, Function(text) text.Contains("Retransmitted Successfully"))
+                Assert.Contains(saved, Function(text) text.Contains("1 Record(s) Retransmitted Successfully"))
             End Using
-            Assert.Equal("T", OtherMastersTests.Rows("select cclientstatus from tblclmast where cclientcode = 'TR1412'").Rows(0)(0))
+            Assert.Equal({"T", "V"}, OtherMastersTests.Rows("select cclientstatus from tblclmast where cclientcode in ('TR1412', 'TR1417') order by cclientcode").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
         Finally
-            ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode = 'TR1412'")
+            ReportsTests.Execute("update tblclmast set cclientstatus = 'V' where cclientcode in ('TR1412', 'TR1417')")
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
