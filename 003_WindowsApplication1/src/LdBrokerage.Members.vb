@@ -367,7 +367,7 @@ End Class
 ''' <summary>The current-row checks and the previous slab the normal brokerage screen adds a row after.</summary>
 Class CommonFrmFunc
     Inherits JobBrokGridValidation
-    Private ReadOnly moScreen As Object
+    Private ReadOnly moScreen As frmDisplayJobBrok
     Public Sub New(poForm As XtraForm, poGridView As GridView)
         MyBase.New(poForm, poGridView)
         moScreen = poForm
@@ -619,8 +619,12 @@ Class BrokerageSchemaClient
     End Function
 End Class
 
-''' <summary>A reply of the brokerage-schema service: its status and messages.</summary>
+''' <summary>
+''' A reply of the brokerage-schema service: its status and messages. The screen takes it as its text (Split, a String
+''' field) by late binding, which Mono's VB runtime does for an IConvertible, not by a CType operator.
+''' </summary>
 Class SchemaResult
+    Implements IConvertible
     Private ReadOnly mcText As String
     Public Sub New(pcText As String)
         mcText = pcText
@@ -633,6 +637,62 @@ Class SchemaResult
     End Function
     Public Overrides Function ToString() As String
         Return mcText
+    End Function
+    Private ReadOnly Property Text As IConvertible
+        Get
+            Return mcText
+        End Get
+    End Property
+    Public Function GetTypeCode() As TypeCode Implements IConvertible.GetTypeCode
+        Return TypeCode.String
+    End Function
+    Public Overloads Function ToString(poProvider As IFormatProvider) As String Implements IConvertible.ToString
+        Return mcText
+    End Function
+    Private Function ToBoolean(poProvider As IFormatProvider) As Boolean Implements IConvertible.ToBoolean
+        Return Text.ToBoolean(poProvider)
+    End Function
+    Private Function ToChar(poProvider As IFormatProvider) As Char Implements IConvertible.ToChar
+        Return Text.ToChar(poProvider)
+    End Function
+    Private Function ToSByte(poProvider As IFormatProvider) As SByte Implements IConvertible.ToSByte
+        Return Text.ToSByte(poProvider)
+    End Function
+    Private Function ToByte(poProvider As IFormatProvider) As Byte Implements IConvertible.ToByte
+        Return Text.ToByte(poProvider)
+    End Function
+    Private Function ToInt16(poProvider As IFormatProvider) As Short Implements IConvertible.ToInt16
+        Return Text.ToInt16(poProvider)
+    End Function
+    Private Function ToUInt16(poProvider As IFormatProvider) As UShort Implements IConvertible.ToUInt16
+        Return Text.ToUInt16(poProvider)
+    End Function
+    Private Function ToInt32(poProvider As IFormatProvider) As Integer Implements IConvertible.ToInt32
+        Return Text.ToInt32(poProvider)
+    End Function
+    Private Function ToUInt32(poProvider As IFormatProvider) As UInteger Implements IConvertible.ToUInt32
+        Return Text.ToUInt32(poProvider)
+    End Function
+    Private Function ToInt64(poProvider As IFormatProvider) As Long Implements IConvertible.ToInt64
+        Return Text.ToInt64(poProvider)
+    End Function
+    Private Function ToUInt64(poProvider As IFormatProvider) As ULong Implements IConvertible.ToUInt64
+        Return Text.ToUInt64(poProvider)
+    End Function
+    Private Function ToSingle(poProvider As IFormatProvider) As Single Implements IConvertible.ToSingle
+        Return Text.ToSingle(poProvider)
+    End Function
+    Private Function ToDouble(poProvider As IFormatProvider) As Double Implements IConvertible.ToDouble
+        Return Text.ToDouble(poProvider)
+    End Function
+    Private Function ToDecimal(poProvider As IFormatProvider) As Decimal Implements IConvertible.ToDecimal
+        Return Text.ToDecimal(poProvider)
+    End Function
+    Private Function ToDateTime(poProvider As IFormatProvider) As Date Implements IConvertible.ToDateTime
+        Return Text.ToDateTime(poProvider)
+    End Function
+    Private Function ToType(poType As Type, poProvider As IFormatProvider) As Object Implements IConvertible.ToType
+        Return Text.ToType(poType, poProvider)
     End Function
 End Class
 

@@ -180,6 +180,36 @@ Public Class LdBrokerageTests
         End Try
     End Sub
 
+    ''' <summary>The normal brokerage saves a code through its procedure, shows the reply's message and leaves Add.</summary>
+    <Fact>
+    Public Sub NormalBrokerageIsSavedAndLeavesAddMode()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        LoginTests.Answering(Sub()
+                                 menu.Show()
+                                 screen = OpenFromMenu(menu, "mnuJobBrok")
+                             End Sub)
+        Dim manager = Toolbar(screen)
+        Try
+            Dim shown = AnsweringYes(Sub()
+                                         Click(manager, "Add")
+                                         Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1"
+                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokCode").Text = "NB01"
+                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokName").Text = "NORMAL ONE"
+                                         Click(manager, "Save")
+                                     End Sub)
+            Assert.Equal({"Do You Want To Save ?", "Record Saved Successfully"}, shown.Select(Function(m) m.Trim()))
+            Assert.False(CType(screen, WindowsApplication1.FrmCore).IsInAddOrEditMode)
+            Assert.Equal("NORMAL ONE", Scalar("SELECT cbrokname FROM zensatro.tblldcmbrokerage WHERE cbrokcode = 'NB01'"))
+        Finally
+            LoginTests.Answering(Sub()
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ProductSchemeIsAddedWithItsPlatformsModifiedAndDeleted()
         LogIn("mnuProductschememaster")
