@@ -135,19 +135,36 @@ Namespace DevExpress.XtraGrid.Views.Base
                                                   End Sub
             AddHandler Dgv.CellValidating, AddressOf DgvCellValidating
             AddHandler Dgv.RowValidating, AddressOf DgvRowValidating
+            ' In check box selection a row is selected by its check box (drawn in its indicator) or by code, not by the grid
+            ' (the row it fills, focuses or a click on a cell selects); once the grid is done, it shows the view's selection again.
             AddHandler Dgv.SelectionChanged, Sub()
                                                  If _syncing Then Return
+                                                 If CheckBoxSelect Then
+                                                     If Dgv.IsHandleCreated Then Dgv.BeginInvoke(New MethodInvoker(AddressOf SyncSelection))
+                                                     Return
+                                                 End If
                                                  _selected.Clear()
                                                  For Each r As DataGridViewRow In Dgv.SelectedRows
                                                      _selected.Add(r.Index)
                                                  Next
                                                  RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(CollectionChangeAction.Refresh, GridControlRows.InvalidRowHandle))
                                              End Sub
+            AddHandler Dgv.CellPainting, Sub(s, e)
+                                             If e.ColumnIndex >= 0 OrElse e.RowIndex < 0 OrElse Not CheckBoxSelect Then Return
+                                             e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
+                                             ControlPaint.DrawCheckBox(e.Graphics, e.CellBounds.Right - 17, e.CellBounds.Top + (e.CellBounds.Height - 13) \ 2, 13, 13, If(IsRowSelected(e.RowIndex), ButtonState.Checked, ButtonState.Normal))
+                                             e.Handled = True
+                                         End Sub
             AddHandler Dgv.DataBindingComplete, Sub()
                                                     If _focused >= 0 AndAlso _focused < Dgv.Rows.Count Then SyncFocusToGrid()
                                                 End Sub
             AddHandler Dgv.Click, Sub(s, e) RaiseClick(e)
             AddHandler Dgv.DoubleClick, Sub(s, e) RaiseDoubleClick(e)
+            AddHandler Dgv.MouseClick, Sub(s, e)
+                                           Dim hit = Dgv.HitTest(e.X, e.Y)
+                                           If e.Button <> MouseButtons.Left OrElse hit.Type <> DataGridViewHitTestType.RowHeader OrElse Not CheckBoxSelect Then Return
+                                           If IsRowSelected(hit.RowIndex) Then UnselectRow(hit.RowIndex) Else SelectRow(hit.RowIndex)
+                                       End Sub
             AddHandler Dgv.KeyDown, Sub(s, e) RaiseKeyDown(e)
             AddHandler Dgv.KeyPress, Sub(s, e) RaiseKeyPress(e)
             AddHandler Dgv.KeyUp, Sub(s, e) RaiseKeyUp(e)
@@ -199,7 +216,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             _addedRow = Nothing
             _focused = If(rows IsNot Nothing AndAlso rows.Count > 0, 0, GridControlRows.InvalidRowHandle)
             _selected.Clear()
-            If _focused >= 0 Then _selected.Add(_focused)
+            If _focused >= 0 AndAlso Not CheckBoxSelect Then _selected.Add(_focused)
             MyBase.OnDataSourceChanged()
             RaiseEvent RowCountChanged(Me, EventArgs.Empty)
             If prev <> _focused OrElse _focused >= 0 Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, _focused))
@@ -705,6 +722,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             If OptionsSelection.MultiSelect Then Return _selected.Where(Function(i) i >= 0 AndAlso i < n).Distinct().OrderBy(Function(i) i).ToArray()
             Return If(IsValidRowHandle(FocusedRowHandle), {FocusedRowHandle}, New Integer() {})
         End Function
+
+        ''' <summary>Whether rows are selected by check boxes (MultiSelectMode CheckBoxRowSelect).</summary>
+        Private ReadOnly Property CheckBoxSelect As Boolean
+            Get
+                Return OptionsSelection.MultiSelect AndAlso OptionsSelection.MultiSelectMode = GridMultiSelectMode.CheckBoxRowSelect
+            End Get
+        End Property
 
         Public Function IsRowSelected(rowHandle As Integer) As Boolean
             Return GetSelectedRows().Contains(rowHandle)

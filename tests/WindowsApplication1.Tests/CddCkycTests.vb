@@ -88,31 +88,38 @@ Public Class CddCkycTests
     End Sub
 
     ''' <summary>
-    ''' CKYC Consent Setting lists the fields with those needing consent ticked; Save keeps the ticks as Y and the others
-    ''' as N, and the list shows them again.
+    ''' CKYC Consent Setting lists the fields with those needing consent ticked, and no other (the first row, stored N, too):
+    ''' Save with no change keeps every consent as stored; a tick and an untick by a click on the rows' check boxes are
+    ''' what Save keeps as Y and N.
     ''' </summary>
     <Fact>
     Public Sub ConsentSettingKeepsTheTickedFields()
+        Dim consents = Function() OtherMastersTests.Rows("select ccolumncaption || ':' || cconsent from tblckycconsent order by 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
+        OtherMastersTests.LoggedInMenu()
+        OtherMastersTests.Rows("update tblckycconsent set cconsent = :a where ccolumncaption = :b", "N", "Applicant First Name")
+        Dim stored = consents()
         Dim shown As List(Of String) = Nothing
         Dim opened = OtherMastersTests.Opened("mnuCKYCConsentsetting", "frmCKYCConsentSetting", shown:=shown)
         Dim screen = opened.Screen
         Try
             Assert.Empty(shown)
-            Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwConsent")
-            Dim row = Function(caption As String) Enumerable.Range(0, grid.RowCount).Single(Function(r) CStr(grid.GetRowCellValue(r, "Field Name")) = caption)
-            Assert.True(grid.IsRowSelected(row("Mobile")))
-            Assert.False(grid.IsRowSelected(row("Gender")))
-            grid.UnselectRow(row("Mobile"))
-            grid.SelectRow(row("Gender"))
             Assert.Equal({"Do You Want to Save", "Consent Setting Save Successfully"}, OtherMastersTests.Press(screen, "btnSave"))
-            Dim stored = OtherMastersTests.Rows("select ccolumname || cconsent from tblckycconsent where ccolumname in (:a, :b, :c) order by 1", "MOBILE", "GENDER", "EMAILID")
-            Assert.Equal({"EMAILIDY", "GENDERY", "MOBILEN"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
-            Assert.True(grid.IsRowSelected(row("Gender")))
-            Assert.False(grid.IsRowSelected(row("Mobile")))
+            Assert.Equal(stored, consents())
+            Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwConsent")
+            Dim rows = grid.GridControl.Controls.OfType(Of DataGridView)().Single()
+            For Each field In {"Mobile", "Gender"}
+                Dim box = rows.GetCellDisplayRectangle(-1, grid.LocateByValue("Field Name", field), False)
+                Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.Right - 10, box.Top + box.Height \ 2, 0)
+                For Each stage In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+                    GetType(DataGridView).GetMethod(stage, Any).Invoke(rows, {click})
+                Next
+            Next
+            Assert.Equal({"Do You Want to Save", "Consent Setting Save Successfully"}, OtherMastersTests.Press(screen, "btnSave"))
+            Assert.Equal(stored.Select(Function(c) If(c = "Mobile:Y", "Mobile:N", If(c = "Gender:N", "Gender:Y", c))), consents())
             Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Press(screen, "btnExit"))
             Assert.True(opened.Button.Enabled)
         Finally
-            OtherMastersTests.Rows("update tblckycconsent set cconsent = case ccolumname when :a then 'Y' else 'N' end where ccolumname in (:b, :c)", "MOBILE", "MOBILE", "GENDER")
+            OtherMastersTests.Rows("update tblckycconsent set cconsent = case ccolumncaption when :a then 'N' else 'Y' end where ccolumncaption in (:b, :c, :d)", "Gender", "Gender", "Mobile", "Applicant First Name")
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
