@@ -86,6 +86,7 @@ Namespace DevExpress.XtraEditors
             AddHandler c.MouseDown, Sub(s, e) OnMouseDown(e)
             AddHandler c.MouseUp, Sub(s, e) OnMouseUp(e)
             AddHandler c.MouseWheel, Sub(s, e) OnMouseWheel(e)
+            AddHandler c.GotFocus, Sub(s, e) MyBase.OnGotFocus(e)
         End Sub
 
         Public Overridable Property EditValue As Object
@@ -317,9 +318,10 @@ Namespace DevExpress.XtraEditors
         Protected Overridable Sub CommitText()
         End Sub
 
+        ''' <summary>As DevExpress does, the editor raises its GotFocus when its inner control takes the focus (a click or Tab
+        ''' into it), once, also when the editor itself was focused and hands the focus on to it.</summary>
         Protected Overrides Sub OnGotFocus(e As EventArgs)
-            MyBase.OnGotFocus(e)
-            If Inner IsNot Nothing AndAlso Inner.CanFocus Then Inner.Focus()
+            If Inner IsNot Nothing AndAlso Inner.CanFocus Then Inner.Focus() Else MyBase.OnGotFocus(e)
         End Sub
 
         Protected Overrides Sub OnEnter(e As EventArgs)

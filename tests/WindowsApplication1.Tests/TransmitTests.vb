@@ -218,19 +218,18 @@ Public Class TransmitTests
         End Try
     End Sub
 
-    ''' <summary>Re-Initialize Batch: a CDSL BO upload batch lists its client whose BO id never came back; saved, the client leaves the batch.</summary>
+    ''' <summary>Re-Initialize Batch: the DP and batch lists fill as the user clicks into them; a CDSL BO upload batch lists its client whose BO id never came back; saved, the client leaves the batch.</summary>
     <Fact>
     Public Sub CdslBatchIsReinitialized()
         Dim opened = OtherMastersTests.Opened("mnuInitBatch", "frmReInitBatch")
         Dim screen = opened.Screen
-        Dim focus = GetType(Control).GetMethod("OnGotFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         Try
             Member(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "ccboAccountType").Text = "CDSL Bo Upload"
             Dim dp = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leDPID")
-            focus.Invoke(dp, {EventArgs.Empty})
+            OtherMastersTests.ClickIn(dp.MaskBox)
             dp.ItemIndex = 0
             Dim batch = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leBatchNo")
-            focus.Invoke(batch, {EventArgs.Empty})
+            OtherMastersTests.ClickIn(batch.MaskBox)
             batch.EditValue = 7D
             OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
             Assert.True(Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwAvailableForRein").LocateByValue("CCLIENTCODE", "RB1414") >= 0)
