@@ -18,13 +18,7 @@ Public Class GlobalModificationTests
     ''' beside its box.</summary>
     Private Shared Sub Tick(screen As Form, column As String, code As String)
         Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwselect")
-        Dim shown = grid.GridControl.Controls.OfType(Of DataGridView)().Single()
-        Dim cell = shown.Rows(grid.LocateByValue(column, code)).Cells.Cast(Of DataGridViewCell)().Single(Function(c) c.OwningColumn.DataPropertyName = "Select")
-        Dim box = shown.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
-        Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.Right - 3, box.Top + box.Height \ 2, 0)
-        For Each stage In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-            GetType(DataGridView).GetMethod(stage, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(shown, {click})
-        Next
+        OtherMastersTests.Tick(grid, grid.LocateByValue(column, code), "Select")
     End Sub
 
     <Fact>

@@ -161,6 +161,18 @@ Public Class OtherMastersTests
         Next
     End Sub
 
+    ''' <summary>Ticks the check cell (of that data column) of a grid's row as the user does, with one click in the cell
+    ''' beside its box.</summary>
+    Friend Shared Sub Tick(grid As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer, column As String)
+        Dim shown = grid.GridControl.Controls.OfType(Of DataGridView)().Single()
+        Dim cell = shown.Rows(rowHandle).Cells.Cast(Of DataGridViewCell)().Single(Function(c) c.OwningColumn.DataPropertyName = column)
+        Dim box = shown.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.Right - 3, box.Top + box.Height \ 2, 0)
+        For Each stage In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(stage, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(shown, {click})
+        Next
+    End Sub
+
     Friend Shared Sub Type(screen As Form, field As String, text As String)
         Dim box As Control = Member(screen, field)
         box.Text = text

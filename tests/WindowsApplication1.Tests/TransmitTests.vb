@@ -93,12 +93,7 @@ Public Class TransmitTests
             OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
             Dim grid = Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwReTransmit")
             Assert.True(grid.LocateByValue("CCLIENTCODE", "TR1417") >= 0)
-            Dim shown = grid.GridControl.Controls.OfType(Of DataGridView)().Single()
-            Dim cell = shown.Rows(grid.LocateByValue("CCLIENTCODE", "TR1412")).Cells.Cast(Of DataGridViewCell)().Single(Function(c) c.OwningColumn.DataPropertyName = "CCHK1")
-            Dim box = shown.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
-            For Each stage In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-                GetType(DataGridView).GetMethod(stage, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(shown, {New MouseEventArgs(MouseButtons.Left, 1, box.Right - 3, box.Top + box.Height \ 2, 0)})
-            Next
+            OtherMastersTests.Tick(grid, grid.LocateByValue("CCLIENTCODE", "TR1412"), "CCHK1")
             Assert.Equal("Records Transmitted   1", Member(Of Control)(screen, "lblRecordsTransmitted").Text)
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
                 Dim saved = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
