@@ -297,7 +297,7 @@ SELECT c.cclientcode AS clientcode, c.cclientname AS clientname, d.cfamilycode A
   FROM zensatro.tblclmast c JOIN zensatro.tblldcldetails d ON d.ncommonclientnumber = c.ncommonclientnumber;
 CREATE TABLE zensatro.zensatro_t_commission_subbroker_hist (firm_id varchar(10), client_code varchar(20),
     exchange_code varchar(10), broker_level numeric, client_sub_broker varchar(20), njobbing numeric, ndelivery numeric,
-    nfutures numeric, noptions numeric, nslbm numeric, nmaxbrokerage numeric, dvalidfrom date, dvalidto date,
+    nfutures numeric, noptions numeric, nslbm numeric, cmaxbrokerage varchar(4000), dvalidfrom date, dvalidto date,
     corigin varchar(1), cuserid varchar(30), dentrydate timestamp DEFAULT now());
 
 INSERT INTO zensatro.ld_companies VALUES ('F01', 'FIRM ONE SECURITIES', 'N'), ('F09', 'CLOSED FIRM', 'Y');
@@ -325,7 +325,8 @@ $$;
 
 -- IN_SVL keeps the sub-brokerage structure for the clients of the firm, branch, family range (sBranchCd to
 -- sFamilyCde, as the screen sends them) and client range given: for each exchange ticked and each sub-broker slot
--- with a code, the slot's jobbing, delivery, futures, options and SLBM shares and its maximum from the new date on,
+-- with a code, the slot's jobbing, delivery, futures, options and SLBM shares and its maximum brokerage (the code of
+-- tblccmbrokmast that the slot's last box takes) from the new date on,
 -- closing the slot's earlier structure on the old date. It answers "99" and the count (the program's procedures'
 -- answer that commits), or "01" when no client is in the range.
 CREATE OR REPLACE PROCEDURE zensatro.in_svl(OUT oresult varchar, IN iclist varchar, IN icuser varchar, IN icbranch varchar)
@@ -360,14 +361,14 @@ BEGIN
          WHERE firm_id = v_firm AND client_code = c.clientcode AND exchange_code = e AND broker_level = n
            AND dvalidto IS NULL;
         INSERT INTO zensatro.zensatro_t_commission_subbroker_hist (firm_id, client_code, exchange_code, broker_level,
-            client_sub_broker, njobbing, ndelivery, nfutures, noptions, nslbm, nmaxbrokerage, dvalidfrom, corigin, cuserid)
+            client_sub_broker, njobbing, ndelivery, nfutures, noptions, nslbm, cmaxbrokerage, dvalidfrom, corigin, cuserid)
         VALUES (v_firm, c.clientcode, e, n, v_code,
             nullif(zensatro.fn_svlvalue(iclist, 'sJbBrok' || n), '')::numeric,
             nullif(zensatro.fn_svlvalue(iclist, 'sDlBrok' || n), '')::numeric,
             nullif(zensatro.fn_svlvalue(iclist, 'sFbBrok' || n), '')::numeric,
             nullif(zensatro.fn_svlvalue(iclist, 'sOpBrok' || n), '')::numeric,
             nullif(zensatro.fn_svlvalue(iclist, 'sBrok' || n || 'SLBM'), '')::numeric,
-            nullif(zensatro.fn_svlvalue(iclist, 'sCBRMaxBrok' || n), '')::numeric, v_new, v_origin, icuser);
+            nullif(zensatro.fn_svlvalue(iclist, 'sCBRMaxBrok' || n), ''), v_new, v_origin, icuser);
       END LOOP;
     END LOOP;
   END LOOP;

@@ -39,10 +39,12 @@ BEGIN
   END IF;
 END $$;
 
--- The back office's beneficiary (margin and pledge) accounts that Beneficiary ID Mapping picks from, by firm.
+-- The back office's beneficiary (margin, pledge and CM) accounts that Beneficiary ID Mapping picks from, by firm; the
+-- Beneficiary Master keeps them (db/181), its code a CHAR as the screen compares it blank-padded ('code ').
 CREATE TABLE IF NOT EXISTS ldbo.tblbeneficiarymaster (
-    cfirmnumber varchar(10), cbendpid varchar(8), cbendpcode varchar(8), cdescription varchar(100), cmarginaccount varchar(1),
-    csegment varchar(10), nproductcode numeric, nnbfcapprovedscrips numeric, cmarginexchange varchar(10), npledgeaccount numeric
+    cfirmnumber varchar(10), cbendpid varchar(8), cbendpcode char(8), cdescription varchar(100), cmarginaccount varchar(1),
+    csegment varchar(10), nproductcode numeric, nnbfcapprovedscrips numeric, cmarginexchange varchar(10), npledgeaccount numeric,
+    ncmaccount numeric
 );
 
 -- sp_benidmappingccm: the beneficiary account (DP id and code) mapped to a firm's exchange for the financial year, for
