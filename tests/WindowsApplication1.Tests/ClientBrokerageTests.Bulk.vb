@@ -9,7 +9,7 @@ Partial Public Class ClientBrokerageTests
     ''' <summary>
     ''' The screen opens on the authorised customers; a firm brings its branches and exchanges, Refresh lists the branch's
     ''' clients, a client list file ticks its clients, Save with no client ticked or with shares over 100 is refused, and after
-    ''' Edit a sub-broker's shares for the ticked exchange are transmitted, kept for each client of the branch; Exit closes it.
+    ''' Edit a sub-broker's shares and maximum brokerage code for the ticked exchange are transmitted, kept for each client of the branch; Exit closes it.
     ''' </summary>
     <Fact>
     Public Sub BulkSubBrokerageTransmitsASubBrokersSharesForTheBranchsClients()
@@ -61,6 +61,12 @@ Partial Public Class ClientBrokerageTests
             GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(rows, {New DataGridViewCellMouseEventArgs(tick, bse, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
             Assert.Equal(1, CInt(exchanges.GetRowCellValue(bse, "Client")))
             Field(Of TextEdit)(screen, "ctxtsubcode1").Text = "SB2401"
+            ' Its maximum brokerage: a code of the brokerage master, which the box's check takes as the user leaves it.
+            Dim most = Field(Of TextEdit)(screen, "ctxtvolbrokerage1")
+            most.Text = "NB2401"
+            Dim leaving As New System.ComponentModel.CancelEventArgs()
+            Raise(most, "OnValidating", leaving)
+            Assert.False(leaving.Cancel)
             For Each share In {"jobbing", "delivery", "futures", "options", "slbm"}
                 For slot = 1 To 4
                     Field(Of TextEdit)(screen, "ntxt" & share & slot).Text = If(slot = 1, If(share = "delivery", "30", "40"), "0")
@@ -73,8 +79,8 @@ Partial Public Class ClientBrokerageTests
             Field(Of TextEdit)(screen, "ntxtjobbing2").Text = "0"
             shown = OtherMastersTests.Doing(Sub() Field(Of SimpleButton)(screen, "cmdsave").PerformClick())
             Assert.Equal({"Confirm to transmit the Sub Brokerage Structure", "Sub brokerage structure transmitted for 3 client(s)"}, shown)
-            Dim kept = OtherMastersTests.Rows("select client_code, client_sub_broker, njobbing, ndelivery from zensatro_t_commission_subbroker_hist where firm_id = 'F01' and exchange_code = 'BSE' and broker_level = 1 and dvalidto is null order by client_code")
-            Assert.Equal({"CB2471:SB2401:40:30", "CB2472:SB2401:40:30", "CB2473:SB2401:40:30"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r(0), r(1), CDec(r(2)), CDec(r(3)))).ToArray())
+            Dim kept = OtherMastersTests.Rows("select client_code, client_sub_broker, njobbing, ndelivery, cmaxbrokerage from zensatro_t_commission_subbroker_hist where firm_id = 'F01' and exchange_code = 'BSE' and broker_level = 1 and dvalidto is null order by client_code")
+            Assert.Equal({"CB2471:SB2401:40:30:NB2401", "CB2472:SB2401:40:30:NB2401", "CB2473:SB2401:40:30:NB2401"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r(0), r(1), CDec(r(2)), CDec(r(3)), r(4))).ToArray())
             Assert.True(Field(Of SimpleButton)(screen, "btnTransmitInLD").Enabled)
             ' Exit asks first, then closes the screen.
             Assert.Single(OtherMastersTests.Doing(Sub() Field(Of SimpleButton)(screen, "cmdexit").PerformClick()))

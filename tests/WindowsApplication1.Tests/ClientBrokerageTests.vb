@@ -479,4 +479,30 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Client brokerage updation saves: after Browse to client 2406 and Edit, the delivery code of the NSE normal book
+    ''' (NIL) becomes DEL01; Save sends the five files by FTP and sp_updatebrokdetails keeps the code beside the jobbing
+    ''' one; the screen leaves edit mode.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientBrokerageUpdationSavesTheChangedCodes()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuClientBrokUpdation", shown)
+        Try
+            Using ftp As New AdminUtilitiesTests.FtpReceiver()
+                OtherMastersTests.Click(screen, "Browse", pick:="CB2406")
+                OtherMastersTests.Click(screen, "Edit")
+                Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwlddeliverybrokerage").SetRowCellValue(0, "CDELIVERYBROKCODE", "DEL01")
+                Dim saved = OtherMastersTests.Click(screen, "Save")
+                Assert.Contains("Brokerage Details Updated Successfully", saved)
+                Assert.True(OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Exit").Enabled, "still in edit mode")
+                Assert.Equal(5, ftp.Received.Count)
+                Assert.Equal("DEL01", OtherMastersTests.Rows("select cdeliverybrokcode from tblldcldeliverybrok where ncommonclientnumber = 2406 and cexchcode = 'NSE' and cbooktype = 'NORMAL'").Rows.Cast(Of DataRow)().Single()(0))
+                Assert.Equal("JOB01", OtherMastersTests.Rows("select cjobbingbrokcode from tblldcljobbingbrok where ncommonclientnumber = 2406").Rows.Cast(Of DataRow)().Single()(0))
+            End Using
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
 End Class

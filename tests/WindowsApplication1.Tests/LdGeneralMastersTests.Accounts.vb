@@ -114,6 +114,47 @@ Partial Public Class LdGeneralMastersTests
             item.Enabled = True
         End Try
     End Sub
+    ''' <summary>
+    ''' Beneficiary Master opens on the stored accounts with no message; Add saves an account for firm 1, which its grid
+    ''' lists and shows when its row is clicked; Edit changes it and Delete removes it (ldbo.tblbeneficiarymaster).
+    ''' </summary>
+    <Fact>
+    Public Sub BeneficiaryMasterAddsShowsChangesAndDeletesAnAccount()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldBenefiaryMaster", Any).GetValue(menu)
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Opened(menu, item, "FrmLdBeneficiaryMaster", shown)
+            Assert.Empty(shown)
+            Assert.Equal(3, Rows(Field(screen, "grConBeneficiaryDetails")).Rows.Count)
+            Click(screen, "Add", "OK")
+            Field(screen, "CmbFirmName").EditValue = "1"
+            Field(screen, "cTxtBeneficiaryId").Text = "12099906"
+            Field(screen, "cTxtBenCode").Text = "00099006"
+            Field(screen, "cTxtAccDescription").Text = "POOL ONLY"
+            Field(screen, "CmbSegmentSelection").Text = "REGULAR"
+            Field(screen, "LeProductCategory").EditValue = 1D
+            Field(screen, "LeMarginExchange").EditValue = "NSE"
+            Assert.Contains("ZENSATRO -Beneficiary Master: Saved Successfully.", Click(screen, "Save", "Yes"))
+            Assert.True(OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Exit").Enabled, "still in add mode")
+            Dim accounts As DevExpress.XtraGrid.Views.Grid.GridView = Field(screen, "grVwBenefiaryAcc")
+            Replying("OK", Sub() accounts.FocusedRowHandle = accounts.LocateByValue("Beneficiary Code", "00099006"))
+            Assert.Equal("POOL ONLY", Field(screen, "cTxtAccDescription").Text)
+            Click(screen, "Edit", "OK")
+            Field(screen, "cTxtAccDescription").Text = "POOL TWO"
+            Assert.Contains("ZENSATRO -Beneficiary Master: Updated Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Equal("POOL TWO", Scalar("select cdescription from ldbo.tblbeneficiarymaster where cbendpcode = '00099006' and cbendpid = '12099906' and cmarginexchange = 'NSE'"))
+            Replying("OK", Sub() accounts.FocusedRowHandle = accounts.LocateByValue("Beneficiary Code", "00099006"))
+            Assert.Contains("ZENSATRO -Beneficiary Master: Deleted Successfully.", Click(screen, "Delete", "Yes"))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.tblbeneficiarymaster where cbendpcode = '00099006'")))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
     <Fact>
     Public Sub MVMMarginMasterListsTheActiveFirms()
         Dim menu = LoggedInMenu()
