@@ -109,7 +109,8 @@ BEGIN
 END $$;
 
 -- Terminal brokerage (LdError "DisplayDesktopTerminalBrok", whose list names the command first; its default comes
--- as "Isdefault" followed by True or False): the reply is 99|message.
+-- as "Isdefault" followed by the screen's IsDefault, which holds "" when the box is ticked and "I" when not, and is
+-- kept as Y or N): the reply is 99|message.
 CREATE TABLE IF NOT EXISTS zensatro.tbldesktopterminalbrok (
     cfirms varchar(200), cmode varchar(10), ccucat varchar(10), cbrokcode varchar(20), cterminal varchar(30), cisdefault varchar(20),
     nminbrok varchar(20), ctermdetail text, cnarration varchar(100), cresdb varchar(50), cminapplicable varchar(20), nfarcontractbrok varchar(20)
@@ -120,7 +121,7 @@ LANGUAGE plpgsql AS $$
 BEGIN
   DELETE FROM zensatro.tbldesktopterminalbrok WHERE cfirms = i2 AND cbrokcode = i5;
   IF i4 <> 'D' THEN
-    INSERT INTO zensatro.tbldesktopterminalbrok VALUES (i2, i3, i4, i5, i6, i7, i8, i9, i10, i11, i12, i13);
+    INSERT INTO zensatro.tbldesktopterminalbrok VALUES (i2, i3, i4, i5, i6, CASE WHEN i7 = 'Isdefault' THEN 'Y' ELSE 'N' END, i8, i9, i10, i11, i12, i13);
   END IF;
   oresult := '99|' || CASE WHEN i4 = 'D' THEN 'Record Deleted Successfully' ELSE 'Record Saved Successfully' END;
 END $$;
@@ -144,9 +145,10 @@ BEGIN
   END IF;
   oresult := '99|' || coalesce(i5, '');
 END $$;
--- Its code check (CheckCodeExist) reads the code column of the table its period mapping names, both BrokCode:
--- the codes the save keeps.
-CREATE VIEW zensatro.brokcode AS SELECT cbrokcode AS brokcode FROM zensatro.tbldefinebroker;
+-- Its code check (CheckCodeExist) reads the code column of the table its period mapping names, both BrokCode, as
+-- the normal brokerage's does (PartFrmJobBrok): the codes the two saves keep.
+CREATE VIEW zensatro.brokcode AS SELECT cbrokcode AS brokcode FROM zensatro.tbldefinebroker
+  UNION ALL SELECT cbrokcode FROM zensatro.tblldcmbrokerage;
 -- Its list, slab grid and record queries (TORVEDOR's getNormalDeviceBrok) read the back office's brokerage lists.
 CREATE SCHEMA IF NOT EXISTS files;
 GRANT USAGE ON SCHEMA files TO dba;

@@ -136,9 +136,17 @@ Module LdBrokerageMembers
         End Get
     End Property
 
-    ''' <summary>Runs a save procedure of the ZENSATRO schema with the list its caller builds, as LD_ExecProcedure does.</summary>
+    ''' <summary>
+    ''' Runs a save procedure of the ZENSATRO schema with the values its caller lists, in order (i1, i2, ...), and its
+    ''' result at the slot pnOutIndex, as LD_ExecProcedure takes them ("name¥direction¥type¥value").
+    ''' </summary>
     Friend Function CommonExecSP(pcProcedure As String, parParams As ArrayList, pcDate As String, pnOutIndex As Integer, pcConnection As String, pnMode As Integer) As String
-        Return CStr(LD_ExecProcedure("ZENSATRO." & pcProcedure, parParams, gcUserId, gcUserPass, gcDataString(0), pnMode))
+        Dim larParams As New ArrayList
+        For Each loValue As Object In parParams
+            larParams.Add("i" & (larParams.Count + 1) & "¥I¥C¥" & CStr(loValue))
+        Next
+        larParams.Insert(pnOutIndex, "oresult¥O¥C¥")
+        Return CStr(LD_ExecProcedure("ZENSATRO." & pcProcedure, larParams, gcUserId, gcUserPass, gcDataString(0), pnMode))
     End Function
 End Module
 
