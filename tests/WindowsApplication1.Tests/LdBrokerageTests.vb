@@ -210,6 +210,103 @@ Public Class LdBrokerageTests
         End Try
     End Sub
 
+    ''' <summary>Logs in and opens the screen from its menu item; the messages it shows on opening are closed.</summary>
+    Private Shared Function OpenedAfterLogIn(item As String, ByRef menu As WindowsApplication1.frmMenu) As Form
+        LogIn()
+        Dim opened As Form = Nothing, shownMenu As New WindowsApplication1.frmMenu()
+        AnsweringYes(Sub()
+                         shownMenu.Show()
+                         opened = OpenFromMenu(shownMenu, item)
+                     End Sub)
+        menu = shownMenu
+        Return opened
+    End Function
+
+    Private Shared Sub Close(screen As Form, menu As WindowsApplication1.frmMenu)
+        LoginTests.Answering(Sub()
+                                 screen.Dispose()
+                                 menu.Dispose()
+                             End Sub)
+    End Sub
+
+    ''' <summary>Adds a code as the user does: Add, the firm, the code and name boxes, Save (Yes); gives the messages shown.</summary>
+    Private Shared Function SavedAs(screen As Form, code As String, codeBox As String, nameBox As String, name As String) As IEnumerable(Of String)
+        Dim manager = Toolbar(screen)
+        Return AnsweringYes(Sub()
+                                If Not CType(screen, WindowsApplication1.FrmCore).IsInAddOrEditMode Then Click(manager, "Add")
+                                Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1"
+                                Field(Of DevExpress.XtraEditors.TextEdit)(screen, codeBox).Text = code
+                                Field(Of DevExpress.XtraEditors.TextEdit)(screen, nameBox).Text = name
+                                Click(manager, "Save")
+                            End Sub).Select(Function(m) m.Trim()).ToList()
+    End Function
+
+    ''' <summary>Issue 64 item 1: the code check reads the codes the normal brokerage keeps, so a saved code is not saved over.</summary>
+    <Fact>
+    Public Sub NormalBrokerageRefusesACodeSavedBefore()
+        Dim menu As WindowsApplication1.frmMenu = Nothing
+        Dim screen = OpenedAfterLogIn("mnuJobBrok", menu)
+        Try
+            Assert.Contains("Record Saved Successfully", SavedAs(screen, "NB02", "ctxtBrokCode", "ctxtBrokName", "NORMAL TWO"))
+            Assert.Equal({"Do You Want To Save ?"}, SavedAs(screen, "NB02", "ctxtBrokCode", "ctxtBrokName", "NORMAL AGAIN"))
+            Assert.Equal("NORMAL TWO", Scalar("SELECT cbrokname FROM zensatro.tblldcmbrokerage WHERE cbrokcode = 'NB02'"))
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>Issue 64 item 5: the terminal brokerage's row holds the values typed, its default as Y.</summary>
+    <Fact>
+    Public Sub TerminalBrokerageKeepsTheValuesTyped()
+        Dim menu As WindowsApplication1.frmMenu = Nothing
+        Dim screen = OpenedAfterLogIn("mnuTerminalBrok", menu)
+        Try
+            Dim shown = AnsweringYes(Sub()
+                                         Click(Toolbar(screen), "Add")
+                                         Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "chkCboEditFirmNo").EditValue = "1"
+                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtBrokCode").Text = "TB01"
+                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtTerminal").Text = "TERM01"
+                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "dtxtMinBrok").Text = "5"
+                                         Field(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "CmbMinApplicable").EditValue = ChrW(1044)
+                                         Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkIsBrokDefault").Checked = True
+                                         Click(Toolbar(screen), "Save")
+                                     End Sub)
+            Assert.Contains("Record Saved Successfully", shown)
+            Assert.Equal("1 I TB01 TERM01 Y 5", Scalar("SELECT concat_ws(' ', cfirms, ccucat, cbrokcode, cterminal, cisdefault, nminbrok) FROM zensatro.tbldesktopterminalbrok"))
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>Issue 64 item 6: the option writer brokerage's code check reads the codes its save keeps.</summary>
+    <Fact>
+    Public Sub OptionWriterBrokerageRefusesACodeItHolds()
+        Dim menu As WindowsApplication1.frmMenu = Nothing
+        Dim screen = OpenedAfterLogIn("mnuOptWriterBrok", menu)
+        Try
+            Assert.Contains("OW01", SavedAs(screen, "OW01", "ctxtBrokCode", "ctxtBrokDesc", "OPTION ONE"))
+            ' Add shows the program's error first, as it does on screen, and then opens the fields.
+            Assert.DoesNotContain("OW01", SavedAs(screen, "OW01", "ctxtBrokCode", "ctxtBrokDesc", "OPTION AGAIN"))
+            Assert.Equal("OPTION ONE", Scalar("SELECT cbrokdesc FROM zensatro.tbloptionbroker WHERE cbrok = 'OW01'"))
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
+    ''' <summary>Issue 64 item 6: the extra charge is saved through SP_MASTER_EXTRACHARGE and a code it holds is refused.</summary>
+    <Fact>
+    Public Sub ExtraChargeIsSavedAndACodeItHoldsRefused()
+        Dim menu As WindowsApplication1.frmMenu = Nothing
+        Dim screen = OpenedAfterLogIn("mnuExtraChargeMast", menu)
+        Try
+            Assert.Contains("Record Saved Successfully", SavedAs(screen, "XC01", "ctxtChargeCode", "ctxtChargeName", "EXTRA ONE"))
+            Assert.Equal({"Do You Want To Save ?"}, SavedAs(screen, "XC01", "ctxtChargeCode", "ctxtChargeName", "EXTRA AGAIN"))
+            Assert.Equal("EXTRA ONE", Scalar("SELECT fcdesc FROM zensatro.tblldextracharge WHERE fccode = 'XC01'"))
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ProductSchemeIsAddedWithItsPlatformsModifiedAndDeleted()
         LogIn("mnuProductschememaster")
