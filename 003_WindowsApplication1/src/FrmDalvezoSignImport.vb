@@ -447,7 +447,9 @@ Public Class FrmDalvezoSignImport
 
                                                   Logger.WriteLog(LogCategory.Log, "In Ftp Download ")
 
-                                                  Dim img As Image = Drawing.Image.FromFile(lcOutpath)
+                                                  ' Read through a stream: Image.FromFile hands the path to GDI+ as it is, and under
+                                                  ' Mono GDI+ does not take this backslash path ("Not enough memory").
+                                                  Dim img As Image = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(lcOutpath)))
                                                   Using ms As New IO.MemoryStream()
                                                       ' The picture is re-encoded as TIFF bytes because
                                                       ' the Sign cell stores pictures as byte arrays.

@@ -224,6 +224,73 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>Import KRA Details: Refresh reads the client's KRA details and the KRA download for the PAN typed
+    ''' (db/183) without an error; the screen shows neither (README).</summary>
+    <Fact>
+    Public Sub KraDetailsRefreshReadsTheClientsAndTheDownloadsDetails()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuImportKRADetails", "frmImportKRADetails", shown)
+        Try
+            Field(Of DevExpress.XtraEditors.TextEdit)(opened.Screen, "ctxtPAN").Text = "ABCPJ8301K"
+            Assert.Empty(OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(opened.Screen, "cmdRefresh").PerformClick()))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Client Signature Import: Refresh lists today's accounts a holder a row (a merged one under the code it went into);
+    ''' Import with none ticked is refused, then fetches each ticked holder's signature (code_holder.TIFF) from the sign
+    ''' parameters' FTP server and keeps it (sp_DalvezoSignImport, db/183).
+    ''' </summary>
+    <Fact>
+    Public Sub SignatureImportKeepsTheTickedHoldersSignatures()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuImpDalvezoSign", "FrmDalvezoSignImport", shown)
+        Dim screen = opened.Screen
+        Dim files = {"/tmp/ccm/utl_file/SIGN01_01.TIFF", "/tmp/ccm/utl_file/SIGN92_01.TIFF"}
+        Try
+            For Each f In files
+                Using sign As New Drawing.Bitmap(40, 20)
+                    sign.Save(f, Drawing.Imaging.ImageFormat.Tiff)
+                End Using
+            Next
+            IO.Directory.CreateDirectory(CStr(GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcLocalOutPutFolder").GetValue(Nothing)))
+            Assert.Empty(OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "but_Refresh").PerformClick()))
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwSignImport")
+            Dim code = Function(r As Integer) CStr(grid.GetRowCellValue(r, "ClientCode"))
+            Dim rows = Enumerable.Range(0, grid.RowCount).ToList()
+            Assert.Contains("SIGN92", rows.Select(code))
+            ' Today's accounts come ticked: the user clears them all, then ticks the two.
+            For Each r In rows.Where(Function(x) CStr(grid.GetRowCellValue(x, "Select")) = "1")
+                OtherMastersTests.Tick(grid, r, "Select")
+            Next
+            Dim import = Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "but_Import")
+            Assert.Equal({"No Client selected for signature importing. "}, OtherMastersTests.Doing(Sub() import.PerformClick()))
+            For Each r In rows.Where(Function(x) code(x) = "SIGN01" OrElse code(x) = "SIGN92")
+                OtherMastersTests.Tick(grid, r, "Select")
+            Next
+            Dim info = Function(c As String) CStr(grid.GetRowCellValue(rows.First(Function(r) code(r) = c), "Info") & "")
+            shown = OtherMastersTests.Doing(Sub()
+                                                import.PerformClick()
+                                                Dim till = Now.AddSeconds(60)
+                                                While Now < till AndAlso {"SIGN01", "SIGN92"}.Any(Function(c) info(c) = "" OrElse info(c).StartsWith("Processing"))
+                                                    Application.DoEvents()
+                                                    Threading.Thread.Sleep(100)
+                                                End While
+                                            End Sub)
+            Assert.Empty(shown)
+            Assert.Equal({"Success.", "Success."}, {info("SIGN01"), info("SIGN92")})
+            Dim kept = OtherMastersTests.Rows("select m.cclientcode, s.csignatureimported, m.cldsignscanned, length(s.pscannedimage) > 0 from tblldclsignature s join tblclmast m on m.ncommonclientnumber = s.ncommonclientnumber where m.cclientcode like 'SIGN0%' order by 1")
+            Assert.Equal({"SIGN01:Y:Y:True", "SIGN02:Y:Y:True"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
+        Finally
+            For Each f In files
+                IO.File.Delete(f)
+            Next
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Client Import from View (New): Refresh lists the firm's pending forms of the KYC front office's views; Save sends
     ''' the ticked form codes' file by FTP and, asked, makes them clients (pk_clientviewimport), shows the import log and
