@@ -447,15 +447,19 @@ Public Module DataTableViews
 End Module
 
 ' A save through a stored procedure whose fields come as "@name=value" or "name?value": each becomes an input
-' parameter of LD_ExecProcedure (the first "name?" with no value is the result), and the procedure's text is
-' the answer.
+' parameter of LD_ExecProcedure (a field with no value, "@name" or the first "name?", is the result), and the
+' procedure's text is the answer.
 Public Class LdProcedureCall
     Public Function execute_SP(ByVal pcProcName As String, ByVal paFields As ArrayList, ByVal pcCommand As String, ByVal pcConnection As String,
                                ByVal pcDataString As String, ByVal pnCalledFrom As Long) As String
-        Dim laParams As New ArrayList From {"oresult¥O¥C¥"}
+        Dim laParams As New ArrayList
         For Each lcField As String In paFields
             Dim lnAt As Integer = lcField.IndexOf("="c)
-            laParams.Add(lcField.Substring(1, lnAt - 1) & "¥I¥C¥" & lcField.Substring(lnAt + 1))
+            If lnAt < 0 Then
+                laParams.Add(lcField.Substring(1) & "¥O¥C¥")
+            Else
+                laParams.Add(lcField.Substring(1, lnAt - 1) & "¥I¥C¥" & lcField.Substring(lnAt + 1))
+            End If
         Next
         Return LD_ExecProcedure(pcProcName, laParams, gcUserId, gcUserPass, pcDataString, pnCalledFrom)
     End Function

@@ -258,7 +258,8 @@ Public Class frmLdTeamleader
         lnTemp = LdCommFunc._CallSaveEntity("SaveLDTeamleaderMaster", lnParameterList, ParameterType, ParameterDirection, ParameterSize(0), 1L)
         SQA = Split(lnTemp, "~", , vbTextCompare)
 
-        If lnTemp.Substring(0, 2) <> "~" Then
+        ' The procedure's reply starts with "99" when it is done (the call commits only then), its message after "~".
+        If lnTemp.Substring(0, 2) <> "99" Then
             Dim msgyes As DialogResult = ShowMessage(lnTemp, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
             Return False
         Else

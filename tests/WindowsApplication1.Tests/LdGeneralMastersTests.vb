@@ -525,6 +525,105 @@ Public Class LdGeneralMastersTests
             End Try
         End Using
     End Sub
+    ' The bank master (issue 65) keeps its banks in BANK@CMLDLINK through sp_ldbankmast (db/182): it opens with no
+    ' message, adds a bank (for the login's default firm, which its save sends in place of the firms ticked), refuses
+    ' the same code again, changes it and deletes it.
+    <Fact>
+    Public Sub BankMasterAddsChangesAndDeletesABank()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldbankmaster", Any).GetValue(menu)
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Opened(menu, item, "frmLDBankMaster", shown)
+            Assert.DoesNotContain(shown, Function(m) m.Contains("Error"))
+            Dim shownTips = Tips(screen)
+            Dim fill = Sub()
+                           Assert.Empty(Click(screen, "Add", "OK"))
+                           Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+                           Field(screen, "ctxtBankCode").Text = "HDFC1"
+                           Field(screen, "CtxtBankName").Text = "HDFC BANK"
+                           Field(screen, "CmbPaymentMode").Text = "NEFT"
+                           Field(screen, "ctxtAdd1").Text = "1 BANK STREET"
+                           Field(screen, "ntxtPinCode").Text = "400001"
+                       End Sub
+            fill()
+            Assert.Equal({"ZENSATRO - Ld Bank Master:  Do You Want To Save ?   ", "ZENSATRO - Ld Bank Master: Saved Successfully."}, Click(screen, "Save", "Yes"))
+            Assert.Equal("1|HDFC BANK|NEFT", CStr(Scalar("select firmnumber || '|' || fibsacct || '|' || cpaymentmode from ldbo.bank where oowncode = 'HDFC1'")))
+            Assert.Equal("HDFC1", Field(screen, "ctxtBankCode").Text)
+            fill()
+            Click(screen, "Save", "Yes")
+            Assert.Contains("Bank code already exists.", shownTips)
+            Click(screen, "Save", "No")
+            Click(screen, "Edit", "OK")
+            Field(screen, "CtxtBankName").Text = "HDFC BANK MUMBAI"
+            Assert.Contains("ZENSATRO - Ld Bank Master: Updated Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Equal("HDFC BANK MUMBAI", CStr(Scalar("select fibsacct from ldbo.bank where oowncode = 'HDFC1'")))
+            Assert.Contains("ZENSATRO - Ld Bank Master: Deleted Successfully.", Click(screen, "Delete", "Yes"))
+            Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.bank")))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
+    ' The team leader master's check for a code that exists and its save (issue 65, db/182): its records come from the
+    ' hidden string table (README), so it opens on that query's error; Add for both firms saves the team leader.
+    <Fact>
+    Public Sub TeamLeaderMasterSavesATeamLeaderForBothFirms()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldteamleader", Any).GetValue(menu)
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Opened(menu, item, "frmLdTeamleader", shown)
+            Dim shownTips = Tips(screen)
+            Dim fill = Sub()
+                           Click(screen, "Add", "OK")
+                           Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+                           Field(screen, "ctxtTeamLeaderCode").Text = "G4TL1"
+                           Field(screen, "CtxtTeamLeaderName").Text = "G4 LEADER ONE"
+                           Field(screen, "ctxtAdd1").Text = "2 MG ROAD"
+                       End Sub
+            fill()
+            shown = Click(screen, "Save", "Yes")
+            Assert.Equal("ZENSATRO - Ld / Teamleader: Saved Successfully.", shown(1))
+            Assert.Equal(2L, CLng(Scalar("select count(*) from ldteamleadermaster where gteamleader = 'G4TL1' and teamname = 'G4 LEADER ONE'")))
+            fill()
+            Click(screen, "Save", "Yes")
+            Assert.Contains("Take Leader code already exists.", shownTips)
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
+    ' The product master (issue 65, db/182) opens on its builder's tables with no message and keeps a product for both
+    ' firms through cmdm_GetIns_LDPRODMAST; it shows the procedure's reply as it stands (README).
+    <Fact>
+    Public Sub ProductMasterSavesAProductForBothFirms()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldproduct", Any).GetValue(menu)
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = Opened(menu, item, "frmLdProductmaster", shown)
+            Assert.Empty(shown)
+            Assert.Empty(Click(screen, "Add", "OK"))
+            Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+            Field(screen, "ntxtProductCode").Text = "77"
+            Field(screen, "ctxtProductName").Text = "EQUITY CASH"
+            Assert.Contains("ZENSATRO - Product Master: 99~Saved Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Equal(2L, CLng(Scalar("select count(*) from ldprodmast where ccodeno = '77' and cproddesc = 'EQUITY CASH'")))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
     ''' <summary>The first value the query gives, as the program reads its tables (LdBrokerageTests.Scalar).</summary>
     Private Shared Function Scalar(sql As String) As Object
         Return GetType(LdBrokerageTests).GetMethod("Scalar", Any).Invoke(Nothing, {sql})
