@@ -93,9 +93,9 @@ Partial Public Class frmLdSubgroupmaster
 
     'lValidateMsg flag is for showing Tooltip properly.
     Private Function ValidateGroupHead(ByVal lValidateMsg As Boolean) As Boolean
-        ' The branch list's DataSource must be a DataView. TryCast gives Nothing otherwise, and
-        ' ToTable then throws. The test is on the list having rows, not on a branch being chosen.
-        If TryCast(leBranch.Properties.DataSource, System.Data.DataView).ToTable().Rows.Count = 0 Then
+        ' The branch list's DataSource must be a DataView. The test is on the list having rows, not on a
+        ' branch being chosen; a list whose query failed holds no table, so it has no branch either.
+        If If(TryCast(leBranch.Properties.DataSource, System.Data.DataView)?.Table?.Rows.Count, 0) = 0 Then
             moCcmTooltip.ShowToolTip(leBranch, "No Branch Exists.", Nothing, ToolTipLocation.BottomLeft, lValidateMsg)
             ValidateGroupHead = False
         Else
@@ -107,7 +107,7 @@ Partial Public Class frmLdSubgroupmaster
     Private Function validateInterestCodeAc(ByVal lValidateMsg As Boolean, Optional ByVal psProType As String = "Firm(s)") As Boolean
         ' Same rule as the branch list: the DataSource must be a DataView, and only an empty list
         ' fails.
-        If TryCast(leInterestAc.Properties.DataSource, System.Data.DataView).ToTable().Rows.Count = 0 Then
+        If If(TryCast(leInterestAc.Properties.DataSource, System.Data.DataView)?.Table?.Rows.Count, 0) = 0 Then
             moCcmTooltip.ShowToolTip(leInterestAc, "No Interest A/c Exists For Selected " + psProType + ".", Nothing, ToolTipLocation.BottomLeft, lValidateMsg)
             validateInterestCodeAc = False
         Else

@@ -624,6 +624,41 @@ Public Class LdGeneralMastersTests
         End Try
     End Sub
 
+    ' The sub-group master (issue 65): closing its firm list refills its branches through getLDSubgroupmaster, whose
+    ' query the hidden string table gives (the database's syntax error at the firms, README); the list that query leaves
+    ' holds no table, which its branch check now counts as no branch, so closing the list again does not end the program.
+    <Fact>
+    Public Sub SubGroupMasterFirmListClosesTwiceOnItsBranchQuerysError()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldsubgrpmaster", Any).GetValue(menu)
+        Try
+            Dim screen = Opened(menu, item, "frmLdSubgroupmaster")
+            Dim shownTips = Tips(screen)
+            Click(screen, "Add", "OK")
+            Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
+            ' Opened and closed as the user does once the firms are ticked (the list's own popup).
+            Dim firms As DevExpress.XtraEditors.PopupBaseEdit = Field(screen, "chkCboEditFirmNo")
+            For i = 1 To 2
+                Dim shown = Replying("OK", Sub()
+                                               firms.ShowPopup()
+                                               Application.DoEvents()
+                                               firms.ClosePopup()
+                                               Application.DoEvents()
+                                           End Sub)
+                Assert.Contains("syntax error at or near ""'2'""", Assert.Single(shown))
+            Next
+            Field(screen, "ctxtSubGrpCode").Text = "SG01"
+            Field(screen, "CtxtSubGrpName").Text = "Sub Group One"
+            Click(screen, "Save", "Yes")
+            Assert.Equal("No Branch Exists.", shownTips.Last())
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
     ''' <summary>The first value the query gives, as the program reads its tables (LdBrokerageTests.Scalar).</summary>
     Private Shared Function Scalar(sql As String) As Object
         Return GetType(LdBrokerageTests).GetMethod("Scalar", Any).Invoke(Nothing, {sql})
