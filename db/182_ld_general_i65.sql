@@ -158,3 +158,17 @@ BEGIN
     oprtype := '98 Unknown action ' || coalesce(cusercat, '');
   END IF;
 END $$;
+
+-- Narration master (FrmLdNarrationmaster, another program's screen): its check for a code that exists reads
+-- ldnarrationmaster, under the columns its display reads. Its records come from the hidden string table and its save
+-- names no procedure (README), so nothing here writes them.
+CREATE TABLE zensatro.ldnarrationmaster (
+  firmno varchar(10), narrationno varchar(10), narration1 varchar(100), narration2 varchar(100), narration3 varchar(100),
+  narration4 varchar(100), purposetype varchar(30), PRIMARY KEY (firmno, narrationno));
+GRANT ALL ON zensatro.ldnarrationmaster TO dba;
+
+-- Relationship master (frmLDRelationshipMaster, another program's screen): the table its navigator's count query
+-- names (LD_RELATIONSHIP_MASTER), under the columns its filters name; its other queries, the navigator's column and its
+-- save's procedure are that program's names that no file gives (README).
+CREATE TABLE zensatro.ld_relationship_master (firm_no varchar(10), relationid varchar(10), relation_code varchar(10));
+GRANT ALL ON zensatro.ld_relationship_master TO dba;
