@@ -60,6 +60,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             SortInfo.View = Me
             OptionsBehavior.View = Me
             OptionsView.View = Me
+            OptionsSelection.View = Me
         End Sub
 
         ''' <summary>The rows as the grid shows them.</summary>
@@ -163,6 +164,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler Dgv.MouseClick, Sub(s, e)
                                            Dim hit = Dgv.HitTest(e.X, e.Y)
                                            If e.Button <> MouseButtons.Left OrElse hit.Type <> DataGridViewHitTestType.RowHeader OrElse Not CheckBoxSelect Then Return
+                                           ' The box's row takes the focus first (where the row left lets it go), as the library's tick does.
+                                           FocusedRowHandle = hit.RowIndex
+                                           If FocusedRowHandle <> hit.RowIndex Then Return
                                            If IsRowSelected(hit.RowIndex) Then UnselectRow(hit.RowIndex) Else SelectRow(hit.RowIndex)
                                        End Sub
             AddHandler Dgv.KeyDown, Sub(s, e) RaiseKeyDown(e)
@@ -729,6 +733,14 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Return OptionsSelection.MultiSelect AndAlso OptionsSelection.MultiSelectMode = GridMultiSelectMode.CheckBoxRowSelect
             End Get
         End Property
+
+        ''' <summary>A change of the selection mode drops the selection kept under the mode left: multiple selection by rows
+        ''' starts with the focused row, selection by check boxes with none ticked.</summary>
+        Friend Sub SelectionModeChanged()
+            _selected.Clear()
+            If IsValidRowHandle(_focused) AndAlso Not CheckBoxSelect Then _selected.Add(_focused)
+            SyncSelection()
+        End Sub
 
         Public Function IsRowSelected(rowHandle As Integer) As Boolean
             Return GetSelectedRows().Contains(rowHandle)

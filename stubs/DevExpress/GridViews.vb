@@ -212,9 +212,30 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property AllowFixedGroups As DefaultBoolean
     End Class
 
+    ''' <summary>A view's selection options; a change of MultiSelect or MultiSelectMode starts the view's selection anew.</summary>
     Public Class GridOptionsSelection
+        Private _multiSelect As Boolean, _multiSelectMode As GridMultiSelectMode
+        Friend View As ColumnView
         Public Property MultiSelect As Boolean
+            Get
+                Return _multiSelect
+            End Get
+            Set(value As Boolean)
+                If value = _multiSelect Then Return
+                _multiSelect = value
+                View?.SelectionModeChanged()
+            End Set
+        End Property
         Public Property MultiSelectMode As GridMultiSelectMode
+            Get
+                Return _multiSelectMode
+            End Get
+            Set(value As GridMultiSelectMode)
+                If value = _multiSelectMode Then Return
+                _multiSelectMode = value
+                View?.SelectionModeChanged()
+            End Set
+        End Property
         Public Property EnableAppearanceFocusedCell As Boolean = True
         Public Property EnableAppearanceFocusedRow As Boolean = True
         Public Property EnableAppearanceHideSelection As Boolean = True

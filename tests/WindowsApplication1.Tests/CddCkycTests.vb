@@ -106,13 +106,8 @@ Public Class CddCkycTests
             Assert.Equal({"Do You Want to Save", "Consent Setting Save Successfully"}, OtherMastersTests.Press(screen, "btnSave"))
             Assert.Equal(stored, consents())
             Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwConsent")
-            Dim rows = grid.GridControl.Controls.OfType(Of DataGridView)().Single()
             For Each field In {"Mobile", "Gender"}
-                Dim box = rows.GetCellDisplayRectangle(-1, grid.LocateByValue("Field Name", field), False)
-                Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.Right - 10, box.Top + box.Height \ 2, 0)
-                For Each stage In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-                    GetType(DataGridView).GetMethod(stage, Any).Invoke(rows, {click})
-                Next
+                ClickRow(grid, grid.LocateByValue("Field Name", field))
             Next
             Assert.Equal({"Do You Want to Save", "Consent Setting Save Successfully"}, OtherMastersTests.Press(screen, "btnSave"))
             Assert.Equal(stored.Select(Function(c) If(c = "Mobile:Y", "Mobile:N", If(c = "Gender:N", "Gender:Y", c))), consents())
@@ -123,6 +118,16 @@ Public Class CddCkycTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+    ''' <summary>Clicks a grid's row as the user does: on its check box (in the row's indicator), or in the cell of that shown column.</summary>
+    Friend Shared Sub ClickRow(grid As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer, Optional column As Integer = -1)
+        Dim rows = grid.GridControl.Controls.OfType(Of DataGridView)().Single()
+        Dim box = rows.GetCellDisplayRectangle(column, rowHandle, False)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.Right - 10, box.Top + box.Height \ 2, 0)
+        For Each stage In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(stage, Any).Invoke(rows, {click})
+        Next
+    End Sub
+
     ''' <summary>Raises the editor's Validating, as leaving it after choosing a value does (the popup opened first, as the user opens it).</summary>
     Private Shared Function Choose(screen As Form, editor As String, value As Object, Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
         Dim box = OtherMastersTests.Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, editor)
@@ -205,7 +210,8 @@ Public Class CddCkycTests
     ''' <summary>
     ''' CKYC Data Reconcile: Import sends the registry's response file by FTP and reads it (sp_readckycEODfile); the
     ''' client's fields that differ from the registry's are listed under Without Consent or With Consent as the consent
-    ''' setting gives; Save keeps every field without consent and the ticked ones with it (sp_readckycdata); Transmit
+    ''' setting gives, none of those with consent ticked; Save keeps every field without consent and the one with it
+    ''' ticked by a click on its check box (sp_readckycdata), not the other (the first row showed ticked); Transmit
     ''' sends them to the back office and, ticked, to CDSL.
     ''' </summary>
     <Fact>
@@ -218,7 +224,7 @@ Public Class CddCkycTests
             Assert.Empty(shown)
             IO.File.WriteAllLines(file, {
                 "cclientcode|cconstitutiontype|nacctholdertype|nckycrefno|capplicantprefix|capplicantfirstname|capplicantlastname|capplicantname|cfatherspouseflag|cfatherspousename|cmothername|cgender|cmaritalstatus|cnationality|ddateofbirth|cresidentialstatus|cpermanentaddress1|cpermanentaddress2|cpermanentcity|cpermanentstate|cpermanentcountry|cpermanentpin|ccorrespondenceaddcountry|nmobile|cemailid",
-                "CK1555|01|1|50015500000001|MRS|ASHA|RAO|ASHA RAO|01|RAMESH RAO|SITA RAO|F|01|IN|1985-03-01|01|14 LAKE ROAD|ANDHERI|MUMBAI|MH|IN|400053|IN|9800009999|asha.rao@localhost"})
+                "CK1555|01|1|50015500000001|MRS|ASHA|RAO|ASHA RAO|01|RAMESH RAO|SITA RAO|F|01|IN|1985-03-01|01|14 LAKE ROAD|ANDHERI|MUMBAI|MH|IN|400053|IN|9800009999|asha.r@localhost"})
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
                 shown = OtherMastersTests.Press(screen, "btnImport", file)
                 Assert.Equal({"Do You Want To Import File", "1 CKYC Record(s) Imported"}, shown.Where(Function(m) m.Trim() <> ""))
@@ -229,8 +235,10 @@ Public Class CddCkycTests
                                       Return Enumerable.Range(0, g.RowCount).Select(Function(r) String.Join(":", {"CCLIENTCODE", "CFIELDNAME", "CCCMDATA", "CCKYCDATA"}.Select(Function(c) CStr(g.GetRowCellValue(r, c))))).ToArray()
                                   End Function
                 Assert.Equal({"CK1555:PERMANENTADDRESS1:12 LAKE ROAD:14 LAKE ROAD"}, differences("GrvwDataWithoutConcent"))
-                Assert.Equal({"CK1555:MOBILE:9800001555:9800009999"}, differences("GrvwDataWithConcent"))
-                OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrvwDataWithConcent").SelectRow(0)
+                Assert.Equal({"CK1555:MOBILE:9800001555:9800009999", "CK1555:EMAILID:asha.rao@localhost:asha.r@localhost"}, differences("GrvwDataWithConcent"))
+                Dim withConsent = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrvwDataWithConcent")
+                Assert.Empty(withConsent.GetSelectedRows())
+                ClickRow(withConsent, 0)
                 OtherMastersTests.Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkTransmittoCDSL").Checked = True
                 Assert.Equal({"Do You Want To Save", "2 Correction(s) Saved"}, OtherMastersTests.Press(screen, "btnSave"))
             End Using

@@ -120,6 +120,34 @@ Public Class ClientBrokerageTests
     End Sub
 
     ''' <summary>
+    ''' Brokerage reduction passing: a click on a request's check box focuses its row, so the cut-off check runs for the
+    ''' request ticked, not for the one focused before (UCC2406, ten days old, was auto-rejected though never ticked).
+    ''' </summary>
+    <Fact>
+    Public Sub PassingChecksTheCutOffOfTheRequestTicked()
+        Const request = "update tblstockbrokcldetails set drequestdate = :a, creject = null, cautoreject = null, cbruser = case when cautoreject = 'Y' then ' ' else cbruser end where ncommonclientnumber = :b"
+        OtherMastersTests.LogIn()
+        OtherMastersTests.Rows(request, Today.AddDays(-10), 2406)
+        OtherMastersTests.Rows(request, Today.AddDays(-1), 2403)
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuBrokerageRedemconf", shown)
+        Try
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwMain")
+            Dim overdue = grid.LocateByValue("CTERMINALID", "UCC2406"), ticked = grid.LocateByValue("CTERMINALID", "UCC2403")
+            LoginTests.Answering(Sub()
+                                     CddCkycTests.ClickRow(grid, overdue, 0)
+                                     CddCkycTests.ClickRow(grid, ticked)
+                                 End Sub)
+            Assert.Equal("", OtherMastersTests.Rows("select coalesce(cautoreject, '') || coalesce(creject, '') from tblstockbrokcldetails where ncommonclientnumber = 2406").Rows(0)(0))
+            Assert.Equal(ticked, grid.FocusedRowHandle)
+            Assert.Equal({ticked}, grid.GetSelectedRows())
+        Finally
+            Close(screen)
+            OtherMastersTests.Rows(request, Today.AddDays(-1), 2406)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Brokerage reduction passing by a branch head (the seeded user CBBRHEAD, designation BR): the request selected is
     ''' passed with the branch head's remark typed in its column, mailed on to the branch, and leaves the branch head's list.
     ''' </summary>
