@@ -87,6 +87,7 @@ Namespace DevExpress.XtraEditors
             AddHandler c.MouseUp, Sub(s, e) OnMouseUp(e)
             AddHandler c.MouseWheel, Sub(s, e) OnMouseWheel(e)
             AddHandler c.GotFocus, Sub(s, e) MyBase.OnGotFocus(e)
+            AddHandler c.LostFocus, Sub(s, e) MyBase.OnLostFocus(e)
         End Sub
 
         Public Overridable Property EditValue As Object
@@ -319,9 +320,14 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         ''' <summary>As DevExpress does, the editor raises its GotFocus when its inner control takes the focus (a click or Tab
-        ''' into it), once, also when the editor itself was focused and hands the focus on to it.</summary>
+        ''' into it), once, also when the editor itself was focused and hands the focus on to it; and its LostFocus once as
+        ''' that control loses the focus (a click or Tab elsewhere), not as the editor hands the focus on.</summary>
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             If Inner IsNot Nothing AndAlso Inner.CanFocus Then Inner.Focus() Else MyBase.OnGotFocus(e)
+        End Sub
+
+        Protected Overrides Sub OnLostFocus(e As EventArgs)
+            If Inner Is Nothing OrElse Not Inner.CanFocus Then MyBase.OnLostFocus(e)
         End Sub
 
         Protected Overrides Sub OnEnter(e As EventArgs)
@@ -461,6 +467,7 @@ Namespace DevExpress.XtraEditors
     Public Class TextEdit
         Inherits BaseEdit
         Private _showing As Boolean
+        Private _left As Boolean
 
         Public Sub New()
             Dim box As New TextBoxMaskBox With {.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
@@ -471,12 +478,17 @@ Namespace DevExpress.XtraEditors
             AddHandler box.KeyDown, AddressOf BoxKeyDown
             AddHandler box.Validating, Sub(s, e) If Not Properties.Mask.Accepts(box.Text, True) Then e.Cancel = Not InvalidValueAccepted(box.Text)
             AddHandler box.Enter, Sub() UpdateDisplay()
-            ' Typed text becomes the value as the box is left, before it shows the value again (Leave comes before Validating).
+            ' Typed text becomes the value as the box is left, before it shows the value again (Leave comes before Validating);
+            ' as the focus then goes (Mono moves it after the checks), it shows the value as an editor without the focus does
+            ' (no value: its NullText). A message box that takes the focus from the box does not leave it.
             AddHandler box.Leave, Sub()
                                       If HiddenByItself Then Return
+                                      _left = True
                                       CommitText()
                                       UpdateDisplay()
                                   End Sub
+            AddHandler box.GotFocus, Sub() _left = False
+            AddHandler box.LostFocus, Sub() If _left Then UpdateDisplay()
             OnPropertiesChanged()
         End Sub
 
@@ -982,7 +994,7 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function ParseText(text As String) As Object
             If String.IsNullOrWhiteSpace(text) Then Return Nothing
             Dim d As Date
-            Dim fmt = Properties.EditFormat.FormatString
+            Dim fmt = If(Properties.EditFormat.FormatString, "")
             If (fmt.Length > 1 AndAlso Date.TryParseExact(text, fmt, Nothing, Globalization.DateTimeStyles.None, d)) OrElse Date.TryParse(text, d) Then Return d
             Return EditValue
         End Function

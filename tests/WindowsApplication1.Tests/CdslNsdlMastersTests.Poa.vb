@@ -455,6 +455,32 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
+    ''' <summary>Clicks into an editor's box, types the text and leaves the box with Tab.</summary>
+    Private Shared Sub LeaveTyped(box As DevExpress.XtraEditors.TextEdit, text As String)
+        OtherMastersTests.ClickIn(box.MaskBox)
+        box.MaskBox.Text = text
+        GetType(Control).GetMethod("ProcessDialogKey", PoaAny).Invoke(box.MaskBox, {Keys.Tab})
+    End Sub
+
+    ''' <summary>The CDSL POA master's unique reference, left with Tab, is copied into the master POA id (its LostFocus, raised once).</summary>
+    <Fact>
+    Public Sub CdslPoaMasterCopiesTheUniqueReferenceAsItIsLeft()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
+            PoaClick(screen, "Add")
+            Dim reference As DevExpress.XtraEditors.TextEdit = PoaMember(screen, "ctxtUniqueRef")
+            Dim lost = 0
+            AddHandler reference.LostFocus, Sub() lost += 1
+            LeaveTyped(reference, "2201000000000003")
+            Assert.Equal("2201000000000003", PoaMember(screen, "ctxtMasterPOAID").Text)
+            Assert.Equal(1, lost)
+        Finally
+            PoaLeave(menu, "cdslpoa")
+        End Try
+    End Sub
+
     ''' <summary>The CDSL POA master through its toolbar: add a DP's master POA and save (its signatory, signature and
     ''' clearing member files go by FTP to the import folder, PK_POAASSIGNMENT.SP_POAASSIGNMENT keeps it), find it with
     ''' Browse, change its city, delete it (Delete, then Save).</summary>
@@ -466,12 +492,12 @@ Partial Public Class CdslNsdlMastersTests
                 Dim shown As List(Of String) = Nothing
                 Dim screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
                 PoaClick(screen, "Add")
-                ' The DP look-up's display field is the hidden string table's (empty): the DP id is typed.
+                LeaveTyped(PoaMember(screen, "ctxtUniqueRef"), "2201000000000002")
+                ' The DP look-up's display field is the hidden string table's (empty): the DP id is typed, and kept while
+                ' the focus stays in the look-up (it shows no text once left).
+                OtherMastersTests.ClickIn(PoaMember(screen, "leDP").MaskBox)
                 PoaMember(screen, "leDP").EditValue = "12345678"
                 PoaMember(screen, "leDP").Text = "12345678"
-                Dim reference As Control = PoaMember(screen, "ctxtUniqueRef")
-                reference.Text = "2201000000000002"
-                GetType(Control).GetMethod("OnLostFocus", PoaAny).Invoke(reference, {EventArgs.Empty})
                 PoaMember(screen, "leStatus").EditValue = 2
                 PoaMember(screen, "leSubStatus").EditValue = 1
                 PoaMember(screen, "leStatement").EditValue = 1

@@ -513,6 +513,23 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ''' <summary>The L&D audit trail's date boxes, whose edit format is a hidden string (Nothing), take a date typed and left
+    ''' with Tab; a click on Refresh lists that day's audit.</summary>
+    <Fact>
+    Public Sub LdAuditTrailTakesTypedDates()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmAuditLDTrailReports)(menu, "mnuldclbrokaudittrailrpt")
+            For Each name In {"dtxtDatefrom", "dtxtDateTo"}
+                Dim box = CType(Member(screen, name), DevExpress.XtraEditors.DateEdit)
+                OtherMastersTests.ClickIn(box.MaskBox)
+                box.MaskBox.Text = "2026-01-05"
+                Run(box.MaskBox, "ProcessDialogKey", Keys.Tab)
+            Next
+            Assert.Empty(LoginTests.Answering(Sub() OtherMastersTests.ClickIn(CType(Member(screen, "cmdRefresh"), Control))))
+            Assert.Equal(1, CType(Member(screen, "grvwAuditBankDetails"), DevExpress.XtraGrid.Views.Grid.GridView).RowCount)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub DataMismatchReportOpensAndLoadsNoComparisonWithoutASubtype()
         Using menu = LoggedInMenu()

@@ -246,4 +246,21 @@ Public Class TransmitTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>Re-Initialize Batch: the Batch No. box clicked into (a DP picked) and left empty gives its NullText again, so Refresh asks for the option.</summary>
+    <Fact>
+    Public Sub BatchLeftEmptyAsksForTheOption()
+        Dim opened = OtherMastersTests.Opened("mnuInitBatch", "frmReInitBatch")
+        Dim screen = opened.Screen
+        Try
+            Member(Of DevExpress.XtraEditors.ComboBoxEdit)(screen, "ccboAccountType").Text = "CDSL Bo Upload"
+            Dim dp = Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leDPID")
+            OtherMastersTests.ClickIn(dp.MaskBox)
+            dp.ItemIndex = 0
+            OtherMastersTests.ClickIn(Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leBatchNo").MaskBox)
+            Assert.Equal({"Select the Option"}, OtherMastersTests.Doing(Sub() OtherMastersTests.ClickIn(Member(Of Control)(screen, "cmdRefresh"))))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
