@@ -467,7 +467,6 @@ Namespace DevExpress.XtraEditors
     Public Class TextEdit
         Inherits BaseEdit
         Private _showing As Boolean
-        Private _left As Boolean
 
         Public Sub New()
             Dim box As New TextBoxMaskBox With {.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
@@ -480,15 +479,13 @@ Namespace DevExpress.XtraEditors
             AddHandler box.Enter, Sub() UpdateDisplay()
             ' Typed text becomes the value as the box is left, before it shows the value again (Leave comes before Validating);
             ' as the focus then goes (Mono moves it after the checks), it shows the value as an editor without the focus does
-            ' (no value: its NullText). A message box that takes the focus from the box does not leave it.
+            ' (no value: its NullText). A box whose leave was refused, or whose focus a message box took, is not left.
             AddHandler box.Leave, Sub()
                                       If HiddenByItself Then Return
-                                      _left = True
                                       CommitText()
                                       UpdateDisplay()
                                   End Sub
-            AddHandler box.GotFocus, Sub() _left = False
-            AddHandler box.LostFocus, Sub() If _left Then UpdateDisplay()
+            AddHandler box.LostFocus, Sub() If Not Contains(TryCast(GetContainerControl(), ContainerControl)?.ActiveControl) Then UpdateDisplay()
             OnPropertiesChanged()
         End Sub
 
