@@ -87,8 +87,16 @@ Namespace DevExpress.XtraEditors
             AddHandler c.MouseUp, Sub(s, e) OnMouseUp(e)
             AddHandler c.MouseWheel, Sub(s, e) OnMouseWheel(e)
             AddHandler c.GotFocus, Sub(s, e) MyBase.OnGotFocus(e)
-            AddHandler c.LostFocus, Sub(s, e) MyBase.OnLostFocus(e)
+            AddHandler c.LostFocus, Sub(s, e) If BoxLeft Then MyBase.OnLostFocus(e)
         End Sub
+
+        ''' <summary>True once the focus has gone on to another control of the editor's form: not while a message box or the
+        ''' stand-in's wait form (which DevExpress shows without taking the focus) holds it, nor when the leave was refused.</summary>
+        Protected ReadOnly Property BoxLeft As Boolean
+            Get
+                Return Not Contains(TryCast(GetContainerControl(), ContainerControl)?.ActiveControl)
+            End Get
+        End Property
 
         Public Overridable Property EditValue As Object
             Get
@@ -321,7 +329,7 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>As DevExpress does, the editor raises its GotFocus when its inner control takes the focus (a click or Tab
         ''' into it), once, also when the editor itself was focused and hands the focus on to it; and its LostFocus once as
-        ''' that control loses the focus (a click or Tab elsewhere), not as the editor hands the focus on.</summary>
+        ''' that control loses the focus to another control (a click or Tab elsewhere), not as the editor hands it on.</summary>
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             If Inner IsNot Nothing AndAlso Inner.CanFocus Then Inner.Focus() Else MyBase.OnGotFocus(e)
         End Sub
@@ -485,7 +493,7 @@ Namespace DevExpress.XtraEditors
                                       CommitText()
                                       UpdateDisplay()
                                   End Sub
-            AddHandler box.LostFocus, Sub() If Not Contains(TryCast(GetContainerControl(), ContainerControl)?.ActiveControl) Then UpdateDisplay()
+            AddHandler box.LostFocus, Sub() If BoxLeft Then UpdateDisplay()
             OnPropertiesChanged()
         End Sub
 
