@@ -87,7 +87,16 @@ Namespace DevExpress.XtraEditors
             AddHandler c.MouseUp, Sub(s, e) OnMouseUp(e)
             AddHandler c.MouseWheel, Sub(s, e) OnMouseWheel(e)
             AddHandler c.GotFocus, Sub(s, e) MyBase.OnGotFocus(e)
+            AddHandler c.LostFocus, Sub(s, e) If BoxLeft Then MyBase.OnLostFocus(e)
         End Sub
+
+        ''' <summary>True once the focus has gone on to another control of the editor's form: not while a message box or the
+        ''' stand-in's wait form (which DevExpress shows without taking the focus) holds it, nor when the leave was refused.</summary>
+        Protected ReadOnly Property BoxLeft As Boolean
+            Get
+                Return Not Contains(TryCast(GetContainerControl(), ContainerControl)?.ActiveControl)
+            End Get
+        End Property
 
         Public Overridable Property EditValue As Object
             Get
@@ -319,9 +328,14 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         ''' <summary>As DevExpress does, the editor raises its GotFocus when its inner control takes the focus (a click or Tab
-        ''' into it), once, also when the editor itself was focused and hands the focus on to it.</summary>
+        ''' into it), once, also when the editor itself was focused and hands the focus on to it; and its LostFocus once as
+        ''' that control loses the focus to another control (a click or Tab elsewhere), not as the editor hands it on.</summary>
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             If Inner IsNot Nothing AndAlso Inner.CanFocus Then Inner.Focus() Else MyBase.OnGotFocus(e)
+        End Sub
+
+        Protected Overrides Sub OnLostFocus(e As EventArgs)
+            If Inner Is Nothing OrElse Not Inner.CanFocus Then MyBase.OnLostFocus(e)
         End Sub
 
         Protected Overrides Sub OnEnter(e As EventArgs)
@@ -471,12 +485,15 @@ Namespace DevExpress.XtraEditors
             AddHandler box.KeyDown, AddressOf BoxKeyDown
             AddHandler box.Validating, Sub(s, e) If Not Properties.Mask.Accepts(box.Text, True) Then e.Cancel = Not InvalidValueAccepted(box.Text)
             AddHandler box.Enter, Sub() UpdateDisplay()
-            ' Typed text becomes the value as the box is left, before it shows the value again (Leave comes before Validating).
+            ' Typed text becomes the value as the box is left, before it shows the value again (Leave comes before Validating);
+            ' as the focus then goes (Mono moves it after the checks), it shows the value as an editor without the focus does
+            ' (no value: its NullText). A box whose leave was refused, or whose focus a message box took, is not left.
             AddHandler box.Leave, Sub()
                                       If HiddenByItself Then Return
                                       CommitText()
                                       UpdateDisplay()
                                   End Sub
+            AddHandler box.LostFocus, Sub() If BoxLeft Then UpdateDisplay()
             OnPropertiesChanged()
         End Sub
 
@@ -982,7 +999,7 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function ParseText(text As String) As Object
             If String.IsNullOrWhiteSpace(text) Then Return Nothing
             Dim d As Date
-            Dim fmt = Properties.EditFormat.FormatString
+            Dim fmt = If(Properties.EditFormat.FormatString, "")
             If (fmt.Length > 1 AndAlso Date.TryParseExact(text, fmt, Nothing, Globalization.DateTimeStyles.None, d)) OrElse Date.TryParse(text, d) Then Return d
             Return EditValue
         End Function
