@@ -26,10 +26,11 @@ BEGIN
   END IF;
 END $$;
 
--- Firm lists as the screens send them ("1, 2" from a checked combo, "1~2" from FrmDpBase's Firms): one firm a row.
+-- Firm lists as the screens send them ("1, 2" from a checked combo, "1~2" from FrmDpBase's Firms, quoted or not): one
+-- firm a row.
 CREATE OR REPLACE FUNCTION zensatro.ld_firmlist(firms varchar) RETURNS SETOF varchar
 LANGUAGE sql IMMUTABLE AS $$
-  SELECT trim(f) FROM regexp_split_to_table(coalesce(firms, ''), '[,~]') AS f WHERE trim(f) <> ''
+  SELECT trim(f) FROM regexp_split_to_table(coalesce(firms, ''), '[,~'']') AS f WHERE trim(f) <> ''
 $$;
 
 -- Custodian Master: the participant (custodian) of a firm on an exchange, its terminal and institution.

@@ -21,7 +21,7 @@ CREATE PROCEDURE zensatro.sp_master_extracharge(OUT oresult varchar, i1 varchar,
 LANGUAGE plpgsql AS $$
 DECLARE firm text;
 BEGIN
-  FOREACH firm IN ARRAY array_remove(regexp_split_to_array(btrim(coalesce(i2, '')), '\s*[~,]\s*'), '') LOOP
+  FOREACH firm IN ARRAY ARRAY(SELECT zensatro.ld_firmlist(i2)) LOOP
     DELETE FROM zensatro.tblldextracharge WHERE fnfirmno = firm AND fccode = i5;
     CONTINUE WHEN i4 = 'D';
     INSERT INTO zensatro.tblldextracharge VALUES (firm, i5, i6, i7, i8);

@@ -9,7 +9,7 @@ CREATE PROCEDURE zensatro.sp_ldbeneficiarymaster(OUT oresult varchar, IN icusera
     IN icmarginexchangecode varchar, IN inpledgeaccountt numeric, IN incmaccountt numeric)
 LANGUAGE plpgsql AS $$
 DECLARE
-  firms varchar[] := array_remove(string_to_array(regexp_replace(coalesce(icfirmnumber, ''), '\s', '', 'g'), ','), '');
+  firms varchar[] := ARRAY(SELECT zensatro.ld_firmlist(icfirmnumber));
   code varchar := trim(coalesce(icbendpcode, ''));
   n integer;
 BEGIN

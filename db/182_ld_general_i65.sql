@@ -4,13 +4,6 @@
 -- code check, cmdm_GetIns_LDPRODMAST of its save). Each procedure takes the screen's arguments in the screen's order,
 -- the result text first: "99~" and a message when done (the screens show what follows "~"), the reason otherwise.
 
--- The firms of a screen's list ("1~2", "1,2"), without blanks.
-CREATE FUNCTION zensatro.ld_firm_list(p_firms varchar) RETURNS varchar[]
-LANGUAGE sql IMMUTABLE AS $$
-  SELECT coalesce(array_agg(trim(f)) FILTER (WHERE trim(f) <> ''), '{}')
-  FROM regexp_split_to_table(coalesce(p_firms, ''), '[~,'']') f
-$$;
-
 -- Bank master (frmLDBankMaster): a bank code per firm with its name, address, account number length, RTGS name,
 -- payment mode and ATOM flag (the columns its queries read), and the ODIN code, lien code and mappings its save sends.
 CREATE TABLE ldbo.bank (
@@ -28,7 +21,7 @@ CREATE PROCEDURE zensatro.sp_ldbankmast(OUT oresult varchar, IN iuact varchar, I
   IN indualmapping varchar, IN inatombank varchar)
 LANGUAGE plpgsql AS $$
 DECLARE
-  firms varchar[] := zensatro.ld_firm_list(icfirmnumber);
+  firms varchar[] := ARRAY(SELECT zensatro.ld_firmlist(icfirmnumber));
   n integer;
 BEGIN
   IF cardinality(firms) = 0 THEN oresult := '98 Select a firm.'; RETURN; END IF;
@@ -76,7 +69,7 @@ CREATE PROCEDURE zensatro.saveldteamleadermaster(OUT cnt varchar, IN gfirmno var
   IN country varchar, IN vcucat varchar)
 LANGUAGE plpgsql AS $$
 DECLARE
-  firms varchar[] := zensatro.ld_firm_list(gfirmno);
+  firms varchar[] := ARRAY(SELECT zensatro.ld_firmlist(gfirmno));
   n integer;
 BEGIN
   IF cardinality(firms) = 0 THEN cnt := '98 Select a firm.'; RETURN; END IF;
@@ -126,7 +119,7 @@ CREATE PROCEDURE zensatro.cmdm_getins_ldprodmast(OUT oprtype varchar, IN cuserca
   IN casiansuffix varchar, IN casianpickdr varchar, IN csuffix varchar, IN luserid varchar, IN ceqprodcode varchar)
 LANGUAGE plpgsql AS $$
 DECLARE
-  firms varchar[] := zensatro.ld_firm_list(cfirm);
+  firms varchar[] := ARRAY(SELECT zensatro.ld_firmlist(cfirm));
   code varchar := ccodeno;
   n integer;
 BEGIN
