@@ -108,4 +108,45 @@ Public Class WaitForm
             Instance() = value
         End Set
     End Property
+
+    ''' <summary>The margin master's form: ShowWaitForm(caption, owner) = True shows the window, = False closes it.</summary>
+    Public WriteOnly Property ShowWaitForm(Optional ByVal pCaption As Object = Nothing, Optional ByVal pOwner As Form = Nothing) As Boolean
+        Set(ByVal value As Boolean)
+            Instance(pCaption, pOwner) = value
+        End Set
+    End Property
+
+    ''' <summary>The institutional client master's form: IsLoading = False closes the window, = True shows it.</summary>
+    Public WriteOnly Property IsLoading As Boolean
+        Set(ByVal value As Boolean)
+            Instance() = value
+        End Set
+    End Property
+
+    ''' <summary>Set as Brokerage Slab Transmit's Refresh starts; it neither shows nor closes the window.</summary>
+    Public Property ShowAction As Boolean
+
+    ''' <summary>The window itself, whose Caption the data mismatch report sets as Properties.Caption.</summary>
+    Public ReadOnly Property Properties As WaitForm
+        Get
+            Return Me
+        End Get
+    End Property
+
+    ''' <summary>The window itself, whose text the report criteria screen sets as ProgressPanel1.Description.</summary>
+    Public ReadOnly Property ProgressPanel1 As WaitForm
+        Get
+            Return Me
+        End Get
+    End Property
+
+    ''' <summary>The text the window shows, as ProgressPanel1.Description.</summary>
+    Public Property Description As String
+        Get
+            Return Caption
+        End Get
+        Set(ByVal value As String)
+            Caption = value
+        End Set
+    End Property
 End Class

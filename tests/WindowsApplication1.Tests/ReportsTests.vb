@@ -391,6 +391,22 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ''' <summary>Account Accepted's first button shows the wait window with the text it gives it (ProgressPanel1.Description)
+    ''' and runs its query, which names another program's voucher tables (mgrahead): the database's error.</summary>
+    <Fact>
+    Public Sub ReportCriteriaScreensFirstButtonShowsTheWaitWindowAndRunsItsQuery()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.frmcomrpt)(menu, "mnuutireport1")
+            Try
+                Dim shown = OtherMastersTests.Doing(Sub() CType(Member(screen, "btncriteria"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+                Assert.Contains("Executing Please wait ....", Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Where(Function(f) f.Visible).Select(Function(f) f.Caption))
+                Assert.Contains(shown, Function(m) m.Contains("from mgrahead"))
+            Finally
+                WindowsApplication1.WaitForm.Instance() = False
+            End Try
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("mnuRptBrokReduction", GetType(WindowsApplication1.FrmBrokRedemReport))>
     <InlineData("mnuRptAccountSummary", GetType(WindowsApplication1.frmRptAccountSummary))>
