@@ -407,6 +407,23 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ''' <summary>FATCA Report (0010) and Form Flow (0002) run their queries past the function and table they name
+    ''' (fn_utikradetails, tblutispecificrej, db/189) to the next piece no db file holds, the database's error.</summary>
+    <Theory>
+    <InlineData("mnurptutifatca", "function zensatro.fn_utiformstatus(numeric) does not exist")>
+    <InlineData("mnuutirpt12", "column tblutispecific.cagentcode does not exist")>
+    Public Sub UtiReportRunsItsQueryToTheNextPieceNoDbFileHolds(item As String, message As String)
+        Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
+            Dim screen = Open(Of WindowsApplication1.frmcomrpt)(menu, item)
+            Try
+                Dim shown = OtherMastersTests.Doing(Sub() CType(Member(screen, "btnOk"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+                Assert.Contains(shown, Function(m) m.Contains(message))
+            Finally
+                WindowsApplication1.WaitForm.Instance() = False
+            End Try
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("mnuRptBrokReduction", GetType(WindowsApplication1.FrmBrokRedemReport))>
     <InlineData("mnuRptAccountSummary", GetType(WindowsApplication1.frmRptAccountSummary))>
