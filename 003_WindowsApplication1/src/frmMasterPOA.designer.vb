@@ -801,12 +801,12 @@ Partial Class frmMasterPOA
         Me.leStatename.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.leStatename.Name = ""
         Me.leStatename.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.leStatename.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("", "", 100, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default])})
-        Me.leStatename.Properties.DisplayMember = ""
+        Me.leStatename.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CSTATENAME", "Statename", 100, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default])})
+        Me.leStatename.Properties.DisplayMember = "CSTATENAME"
         Me.leStatename.Properties.NullText = ""
         Me.leStatename.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
         Me.leStatename.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
-        Me.leStatename.Properties.ValueMember = ""
+        Me.leStatename.Properties.ValueMember = "CSTATENAME"
         Me.leStatename.Size = New System.Drawing.Size(153, 22)
         Me.leStatename.StyleController = Me.stccTextController
         Me.leStatename.TabIndex = 9
@@ -953,8 +953,8 @@ Partial Class frmMasterPOA
         Me.leTitle.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.leTitle.Name = ""
         Me.leTitle.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.leTitle.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("", "", 100, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default])})
-        Me.leTitle.Properties.DisplayMember = ""
+        Me.leTitle.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CTITLE", "Title", 100, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default])})
+        Me.leTitle.Properties.DisplayMember = "CTITLE"
         Me.leTitle.Properties.NullText = ""
         Me.leTitle.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
         Me.leTitle.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
@@ -1106,12 +1106,12 @@ Partial Class frmMasterPOA
         Me.leSubStatus.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.leSubStatus.Name = ""
         Me.leSubStatus.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.leSubStatus.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("", "", 100, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default]), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("", "")})
-        Me.leSubStatus.Properties.DisplayMember = ""
+        Me.leSubStatus.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CCUSTOMERSUBSTATUS", "Customer Sub-Status", 100, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default]), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("NCUSTOMERSUBSTATUSCODE", "Custsubstatus")})
+        Me.leSubStatus.Properties.DisplayMember = "CCUSTOMERSUBSTATUS"
         Me.leSubStatus.Properties.NullText = ""
         Me.leSubStatus.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
         Me.leSubStatus.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
-        Me.leSubStatus.Properties.ValueMember = ""
+        Me.leSubStatus.Properties.ValueMember = "NCUSTOMERSUBSTATUSCODE"
         Me.leSubStatus.Size = New System.Drawing.Size(326, 22)
         Me.leSubStatus.StyleController = Me.stccTextController
         Me.leSubStatus.TabIndex = 9
@@ -1132,12 +1132,12 @@ Partial Class frmMasterPOA
         Me.leOccupation.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.leOccupation.Name = ""
         Me.leOccupation.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.leOccupation.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("", ""), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("", "")})
-        Me.leOccupation.Properties.DisplayMember = ""
+        Me.leOccupation.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CCUSTOMEROCCUPATIONTYPE", "Occu"), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("NCUSTOMEROCCUPATION", "Occu.")})
+        Me.leOccupation.Properties.DisplayMember = "CCUSTOMEROCCUPATIONTYPE"
         Me.leOccupation.Properties.NullText = ""
         Me.leOccupation.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
         Me.leOccupation.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
-        Me.leOccupation.Properties.ValueMember = ""
+        Me.leOccupation.Properties.ValueMember = "NCUSTOMEROCCUPATION"
         Me.leOccupation.Size = New System.Drawing.Size(124, 22)
         Me.leOccupation.StyleController = Me.stccTextController
         Me.leOccupation.TabIndex = 6
@@ -1198,12 +1198,12 @@ Partial Class frmMasterPOA
         Me.leStatus.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.leStatus.Name = ""
         Me.leStatus.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.leStatus.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("", "", 250, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default]), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("", "")})
-        Me.leStatus.Properties.DisplayMember = ""
+        Me.leStatus.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CCUSTOMERSTATUS", "Customer Status", 250, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default]), New DevExpress.XtraEditors.Controls.LookUpColumnInfo("NCUSTOMERSTATUSCODE", "CustStatus")})
+        Me.leStatus.Properties.DisplayMember = "CCUSTOMERSTATUS"
         Me.leStatus.Properties.NullText = ""
         Me.leStatus.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
         Me.leStatus.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
-        Me.leStatus.Properties.ValueMember = ""
+        Me.leStatus.Properties.ValueMember = "NCUSTOMERSTATUSCODE"
         Me.leStatus.Size = New System.Drawing.Size(116, 22)
         Me.leStatus.StyleController = Me.stccTextController
         Me.leStatus.TabIndex = 8
@@ -1224,11 +1224,11 @@ Partial Class frmMasterPOA
         Me.leStatement.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.leStatement.Name = ""
         Me.leStatement.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.leStatement.Properties.DisplayMember = ""
+        Me.leStatement.Properties.DisplayMember = "CSTATEMENTDESCRIPTION"
         Me.leStatement.Properties.NullText = ""
         Me.leStatement.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
         Me.leStatement.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
-        Me.leStatement.Properties.ValueMember = ""
+        Me.leStatement.Properties.ValueMember = "NSTATEMENTFREQUENCY"
         Me.leStatement.Size = New System.Drawing.Size(116, 22)
         Me.leStatement.StyleController = Me.stccTextController
         Me.leStatement.TabIndex = 4
@@ -1249,8 +1249,8 @@ Partial Class frmMasterPOA
         Me.leDP.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.leDP.Name = ""
         Me.leDP.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.leDP.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("", "", 100, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default])})
-        Me.leDP.Properties.DisplayMember = ""
+        Me.leDP.Properties.Columns.AddRange(New DevExpress.XtraEditors.Controls.LookUpColumnInfo() {New DevExpress.XtraEditors.Controls.LookUpColumnInfo("NDPID", "DP Id", 100, DevExpress.Utils.FormatType.None, "", True, DevExpress.Utils.HorzAlignment.[Default], DevExpress.Data.ColumnSortOrder.None, DevExpress.Utils.DefaultBoolean.[Default])})
+        Me.leDP.Properties.DisplayMember = "NDPID"
         Me.leDP.Properties.NullText = ""
         Me.leDP.Properties.PopupFormMinSize = New System.Drawing.Size(300, 50)
         Me.leDP.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete

@@ -481,6 +481,14 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
+    ''' <summary>Opens the look-up's list with its button and clicks the row that shows the text.</summary>
+    Private Shared Sub PoaPick(box As DevExpress.XtraEditors.LookUpEdit, shown As String)
+        GetType(Control).GetMethod("OnClick", PoaAny).Invoke(box.Controls.Cast(Of Control)().SelectMany(Function(c) c.Controls.OfType(Of Button)()).Single(), {EventArgs.Empty})
+        Dim list As DataGridView = GetType(DevExpress.XtraEditors.LookUpEditBase).GetField("_list", PoaAny).GetValue(box)
+        Dim row = list.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = shown)
+        GetType(DataGridView).GetMethod("OnCellClick", PoaAny).Invoke(list, {New DataGridViewCellEventArgs(0, row.Index)})
+    End Sub
+
     ''' <summary>The CDSL POA master through its toolbar: add a DP's master POA and save (its signatory, signature and
     ''' clearing member files go by FTP to the import folder, PK_POAASSIGNMENT.SP_POAASSIGNMENT keeps it), find it with
     ''' Browse, change its city, delete it (Delete, then Save).</summary>
@@ -493,16 +501,10 @@ Partial Public Class CdslNsdlMastersTests
                 Dim screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
                 PoaClick(screen, "Add")
                 LeaveTyped(PoaMember(screen, "ctxtUniqueRef"), "2201000000000002")
-                ' The DP look-up's display field is the hidden string table's (empty): the DP id is typed, and kept while
-                ' the focus stays in the look-up (it shows no text once left).
-                OtherMastersTests.ClickIn(PoaMember(screen, "leDP").MaskBox)
-                PoaMember(screen, "leDP").EditValue = "12345678"
-                PoaMember(screen, "leDP").Text = "12345678"
-                PoaMember(screen, "leStatus").EditValue = 2
-                PoaMember(screen, "leSubStatus").EditValue = 1
-                PoaMember(screen, "leStatement").EditValue = 1
-                PoaMember(screen, "leOccupation").EditValue = 2
-                PoaMember(screen, "leStatename").EditValue = "KARNATAKA"
+                ' The look-ups list their names; the statement keeps the Monthly that Add shows.
+                For Each pick In {("leDP", "12345678"), ("leStatus", "Corporate"), ("leSubStatus", "Corporate Domestic"), ("leOccupation", "BUSINESS"), ("leStatename", "KARNATAKA"), ("leTitle", "MS")}
+                    PoaPick(PoaMember(screen, pick.Item1), pick.Item2)
+                Next
                 PoaMember(screen, "ctxtFirstName").Text = "GUPTA CAPITAL LTD"
                 PoaMember(screen, "ctxtPANNumber").Text = "AAACG1234K"
                 PoaMember(screen, "ctxtAddress1").Text = "2 MG Road"
@@ -512,8 +514,8 @@ Partial Public Class CdslNsdlMastersTests
                 PoaMember(screen, "cmbMappingFlag").Text = "2-Unmap CM Accounts"
                 Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Saved Successfully"))
                 Assert.Equal(3, ftp.Received.Count)
-                Assert.Equal("12345678|GUPTA CAPITAL LTD|BENGALURU|KARNATAKA|2|2|S",
-                             PoaRows("select ndpid, caccountname, ccity, cstate, ncustomerstatuscode, nmappingflag, cstatusflag from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
+                Assert.Equal("12345678|GUPTA CAPITAL LTD|BENGALURU|KARNATAKA|2|1|1|MS|2|S",
+                             PoaRows("select ndpid, caccountname, ccity, cstate, ncustomerstatuscode, ncustomersubstatuscode, nstatementfrequency, ctitle, nmappingflag, cstatusflag from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
 
                 ' Opened afresh, the screen finds it with Browse and Edit changes its city.
                 PoaLeave(menu, "cdslpoa")
