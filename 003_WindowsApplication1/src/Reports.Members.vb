@@ -1071,7 +1071,23 @@ Partial Public Class frmRptAll
     End Sub
     Private Sub FillClient()
     End Sub
+    ''' <summary>Shows the report box of the items whose report (ShowReport's clsReport routine) builds its SQL for the kind
+    ''' picked there, with the kinds that routine names (TeleAuditorRpt, ComrptFatca, CDDClientDetailsRpt, CIPClientDetails,
+    ''' UtiUIDAuthDetailsRpt).</summary>
     Private Sub ReportReload()
+        Dim kinds As String()
+        Select Case intMenuIndex
+            Case 47 : kinds = {"Telecaller / Auditor Report"}
+            Case 48 : kinds = {"FATCA Details Report"}
+            Case 51 : kinds = {"Prior 90 days", "Overdue Report", "Panwise Report", "CDD Report", "AUM aggregation"}
+            Case 53 : kinds = {"Renewal (30 days)", "Renewal (90 days)- PMS", "Overdue Report", "History report", "CIP Report"}
+            Case 54 : kinds = {"UID Auth Status", "UID Bulk Update"}
+            Case Else : Exit Sub
+        End Select
+        CboReport.Properties.Items.AddRange(kinds)
+        CboReport.Width = 160
+        lblreport.Visible = True
+        CboReport.Visible = True
     End Sub
     Private Sub Clear()
     End Sub

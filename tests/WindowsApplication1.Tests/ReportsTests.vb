@@ -211,27 +211,43 @@ Public Class ReportsTests
         End Try
     End Sub
 
-    ''' <summary>The report items that report the kind typed into the screen's report box (CboReport, which no piece of the
-    ''' program fills), with the kind, a column and a value one of the rows of db/129 shows.</summary>
-    Public Shared ReadOnly Property RptAllNamedReports As TheoryData(Of String, String, String, String)
+    ''' <summary>The report items that report the kind named in the screen's report box (CboReport): the five client
+    ''' information reports list their kinds there (frmRptAll's ReportReload), the SSL common report's, hidden, is typed;
+    ''' with the kind, a column and a value one of the rows of db/129 shows.</summary>
+    Public Shared ReadOnly Property RptAllNamedReports As TheoryData(Of String, String, String, String, Boolean)
         Get
-            Return New TheoryData(Of String, String, String, String) From {
-                {"mnurptTeleAuditor", "Telecaller / Auditor Report", "Form Code", "INW0092"},
-                {"mnuRptUtiUIDAuth", "UID Auth Status", "Client Code", "C0002"},
-                {"mnuRptutiCIP", "CIP Report", "SA Score", "42"},
-                {"mnuCDDClientDetilsRpt", "CDD Report", "PAN Number", "ABCPD5678L"},
-                {"mnurptFATCA", "FATCA Details Report", "Source Of Wealth", "SALARY"},
-                {"mnuRptCALTENEXUcc", "BSE UCC Report", "UCC code", "UCC0002"}}
+            Return New TheoryData(Of String, String, String, String, Boolean) From {
+                {"mnurptTeleAuditor", "Telecaller / Auditor Report", "Form Code", "INW0092", True},
+                {"mnuRptUtiUIDAuth", "UID Auth Status", "Client Code", "C0002", True},
+                {"mnuRptutiCIP", "CIP Report", "SA Score", "42", True},
+                {"mnuCDDClientDetilsRpt", "CDD Report", "PAN Number", "ABCPD5678L", True},
+                {"mnurptFATCA", "FATCA Details Report", "Source Of Wealth", "SALARY", True},
+                {"mnuRptCALTENEXUcc", "BSE UCC Report", "UCC code", "UCC0002", False}}
         End Get
     End Property
 
+    ''' <summary>Opens the combo's list with its button and clicks the item of that text.</summary>
+    Private Shared Sub Pick(box As DevExpress.XtraEditors.ComboBoxEdit, item As String)
+        GetType(Control).GetMethod("OnClick", Hidden).Invoke(box.Controls.Cast(Of Control)().SelectMany(Function(c) c.Controls.OfType(Of Button)()).Single(), {EventArgs.Empty})
+        Dim drop = CType(GetType(DevExpress.XtraEditors.PopupBaseEdit).GetField("_drop", Hidden).GetValue(box), ToolStripDropDown)
+        Dim list = CType(drop.Items.Cast(Of ToolStripControlHost).Single().Control, ListBox)
+        Dim at = list.GetItemRectangle(list.FindStringExact(item))
+        For Each kind In {&H201, &H202}
+            GetType(Control).GetMethod("WndProc", Hidden).Invoke(list, {Message.Create(list.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr((at.X + 5) Or ((at.Y + at.Height \ 2) << 16)))})
+        Next
+        Application.DoEvents()
+    End Sub
+
     <Theory, MemberData(NameOf(RptAllNamedReports))>
-    Public Sub CommonReportListsTheRowsOfTheReportTypedInItsReportBox(item As String, report As String, column As String, value As String)
+    Public Sub CommonReportListsTheRowsOfTheReportNamedInItsReportBox(item As String, report As String, column As String, value As String, listed As Boolean)
         Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
             Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, item)
             CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
             CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
-            CType(Member(screen, "CboReport"), DevExpress.XtraEditors.ComboBoxEdit).Text = report
+            Dim box = CType(Member(screen, "CboReport"), DevExpress.XtraEditors.ComboBoxEdit)
+            Assert.Equal(listed, box.Visible)
+            If listed Then Pick(box, report) Else box.Text = report
+            Assert.Equal(report, box.Text)
             Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Preview", "BarManagerRptAll")))
             Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Contains(value, Enumerable.Range(0, grid.RowCount).Select(Function(i) Convert.ToString(grid.GetRowCellValue(i, column))))
