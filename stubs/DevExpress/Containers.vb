@@ -831,6 +831,12 @@ Namespace DevExpress.XtraTab
             Controls.Add(Pages)
             Appearance.Bind(Me)
             AddHandler Pages.Selecting, Sub(s, e)
+                                            ' The tab strip has taken the focus (Mono's does so before this event): a box of the
+                                            ' page left whose check refused to be left keeps it, and its page stays shown.
+                                            If Not XtraEditors.BaseEdit.InLeaveCheck AndAlso Pages.TabPages.Cast(Of TabPage)().Any(Function(p) p IsNot e.TabPage AndAlso p.ContainsFocus) Then
+                                                e.Cancel = True
+                                                Return
+                                            End If
                                             Dim c As New TabPageChangingEventArgs(_last, TryCast(e.TabPage, XtraTabPage))
                                             RaiseEvent SelectedPageChanging(Me, c)
                                             e.Cancel = c.Cancel

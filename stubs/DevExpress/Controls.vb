@@ -88,6 +88,13 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ''' <summary>Nor when it takes a smaller font once made (a screen opened as an MDI child takes the MDI window's, which
+        ''' squeezed the CTCL terminal master's pages over their last boxes): the mode set again keeps the smaller measure.</summary>
+        Protected Overrides Sub OnFontChanged(e As EventArgs)
+            If AutoScaleMode = AutoScaleMode.Font Then AutoScaleMode = AutoScaleMode.Font
+            MyBase.OnFontChanged(e)
+        End Sub
+
         ''' <summary>A window that opens maximized takes the screen's working area even where no window manager
         ''' maximizes it (Mono under a bare X server keeps its designed size).</summary>
         Protected Overrides Sub OnShown(e As EventArgs)

@@ -375,6 +375,49 @@ Public Class BranchTerminalTests
         Assert.Equal(ids.Count - 1, afterDelete.Count)
     End Sub
 
+    ''' <summary>The CTCL terminal master's permanent pincode, shown at the foot of its page, takes six typed digits: the screen
+    ''' turns to Other Details at each one, and its check, which refuses a shorter pincode, keeps the box and its page until
+    ''' the sixth; then Other Details shows, its relationship focused.</summary>
+    <Fact>
+    Public Sub PermanentPincodeTakesSixTypedDigitsBeforeOtherDetails()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim any = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim shownOnPage = False, pages As New List(Of String), pin = "", focusedLast = ""
+        AnsweringYes(Sub()
+                         menu.Show()
+                         Dim screen = OpenFromMenu(menu, "mnuLdCTCLTerminal")
+                         Toolbar(screen, "Add")
+                         Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)(screen, "CmbFirmNumber").EditValue = "1"
+                         Dim tabs = Field(Of DevExpress.XtraTab.XtraTabControl)(screen, "XtraTabControl1")
+                         Dim strip = tabs.Controls.OfType(Of TabControl)().Single()
+                         Dim header = strip.GetTabRect(1)
+                         ' Two clicks on its header: the first leaves the firm box, whose check puts the focus on the market segment.
+                         For Each kind In {&H201, &H202, &H201, &H202}
+                             GetType(Control).GetMethod("WndProc", any).Invoke(strip, {Message.Create(strip.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr((header.X + 5) Or ((header.Y + 5) << 16)))})
+                             Application.DoEvents()
+                         Next
+                         Dim box = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtAPDPermntPincode").MaskBox
+                         shownOnPage = tabs.SelectedTabPage.ClientRectangle.Contains(tabs.SelectedTabPage.RectangleToClient(box.RectangleToScreen(box.ClientRectangle)))
+                         OtherMastersTests.ClickIn(box)
+                         Dim focused As Func(Of Control, Control) = Function(c) If(c.Focused, c, c.Controls.Cast(Of Control)().Select(Function(x) focused(x)).FirstOrDefault(Function(x) x IsNot Nothing))
+                         For Each digit In "400001"
+                             Dim target = focused(screen)
+                             GetType(Control).GetMethod("WndProc", any).Invoke(target, {Message.Create(target.Handle, &H102, New IntPtr(AscW(digit)), IntPtr.Zero)})
+                             Application.DoEvents()
+                             pages.Add(tabs.SelectedTabPage.Name)
+                         Next
+                         pin = box.Text
+                         focusedLast = focused(screen)?.Parent?.Name
+                         screen.Dispose()
+                         menu.Hide()
+                     End Sub)
+        Assert.True(shownOnPage)
+        Assert.Equal("400001", pin)
+        Assert.Equal({"XtraTabPage2", "XtraTabPage2", "XtraTabPage2", "XtraTabPage2", "XtraTabPage2", "XtraTabPage3"}, pages)
+        Assert.Equal("CboODRelationship", focusedLast)
+    End Sub
+
     ''' <summary>The L&amp;D branch master creates a branch for the ticked firm and lists it among the branches, renames it, and deletes it.</summary>
     <Fact>
     Public Sub BranchIsCreatedModifiedAndDeletedForTheTickedFirm()
