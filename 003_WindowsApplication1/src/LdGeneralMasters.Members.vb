@@ -1085,8 +1085,11 @@ Partial Public Class frmLDDealermaster
     Private Function SetString(Of T)(ByVal value As Object) As Object
         Return CheckForNull(Of T)(value)
     End Function
+    ' The entry is cleared for the firms just chosen, which the firm list keeps.
     Private Sub ClearDealerControls(ByVal poControl As Control)
+        Dim loFirms As Object = chkCboEditFirmNo.EditValue
         mnuBarAutomate.moLdcommFunc.LD_ClearControls(Me)
+        chkCboEditFirmNo.SetEditValue(loFirms)
     End Sub
     Private Sub LoadProductGrid(ByVal pnMode As LoadMode, ByVal pcCode As String)
         grconProduct.DataSource = Nothing

@@ -764,4 +764,40 @@ Public Class LdGeneralMastersTests
             item.Enabled = True
         End Try
     End Sub
+
+    ' The dealer master (issue 69): closing its firm list clears the entry for the firms ticked, which the list keeps, so
+    ' Save goes past its firm check; it stops at the branch, whose list the hidden string table fills (README).
+    <Fact>
+    Public Sub DealerMasterKeepsTheFirmsTickedAsItsListCloses()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnulddealer", Any).GetValue(menu)
+        Try
+            Dim screen = Opened(menu, item, "frmLDDealermaster")
+            Dim shownTips = Tips(screen)
+            Click(screen, "Add", "OK")
+            Dim firms As DevExpress.XtraEditors.PopupBaseEdit = Field(screen, "chkCboEditFirmNo")
+            firms.ShowPopup()
+            Dim drop = CType(GetType(DevExpress.XtraEditors.PopupBaseEdit).GetField("_drop", Any).GetValue(firms), ToolStripDropDown)
+            Dim list = CType(drop.Items.Cast(Of ToolStripControlHost).Single().Control, CheckedListBox)
+            For i = 0 To list.Items.Count - 1
+                Dim at = list.GetItemRectangle(i)
+                For Each kind In {&H201, &H202}
+                    GetType(Control).GetMethod("WndProc", Any).Invoke(list, {Message.Create(list.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr(5 Or ((at.Top + 3) << 16)))})
+                Next
+                Application.DoEvents()
+            Next
+            firms.ClosePopup()
+            Application.DoEvents()
+            Assert.Equal("CCM COMMODITIES LTD, CCM SECURITIES LTD", firms.Text)
+            Field(screen, "ctxtDealerCode").Text = "DLR1"
+            Field(screen, "CtxtDealerName").Text = "RAVI DEALER"
+            Click(screen, "Save", "Yes")
+            Assert.Equal("Branch Code should not be empty", shownTips.Last())
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
 End Class
