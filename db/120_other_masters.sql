@@ -147,12 +147,14 @@ GRANT USAGE ON SCHEMA ldbo TO dba;
 CREATE OR REPLACE VIEW ldbo.tblfirmcreation AS SELECT * FROM zensatro.tblfirmcreation;
 GRANT SELECT ON ldbo.tblfirmcreation TO dba;
 
--- One derivative for one firm: add ("I"), change ("U") or delete ("D") the FUTOPT row of that own code.
+-- One derivative for one firm: add ("I"), change ("U") or delete ("D") the FUTOPT row of that own code; its code is
+-- the F and O underlying.
 CREATE PROCEDURE zensatro.sp_bravanixsmarket(OUT oresult varchar, IN iuact varchar, IN icfirmnumber varchar, IN icowncode varchar,
   IN inmultiplier numeric, IN icinstrutyp varchar, IN inbaseunit numeric, IN icunitofmeasurement varchar, IN icunitoftrading varchar,
   IN intradeablelot numeric, IN ingeneralnumerator numeric, IN ingeneraldenominator numeric, IN inpricenumerator numeric,
   IN inpricedenominator numeric, IN inperiod numeric, IN idexpirydate date, IN icdemat varchar, IN iccashsearchcode varchar,
-  IN icbloombergcode varchar, IN iccusipcode varchar, IN icseedolcode varchar, IN icreuterscode varchar, IN icbondscrip varchar)
+  IN icbloombergcode varchar, IN iccusipcode varchar, IN icseedolcode varchar, IN icreuterscode varchar, IN icbondscrip varchar,
+  IN icfounderlying varchar, IN icshortname varchar, IN icexchangetoken varchar, IN icclearingcode varchar)
 LANGUAGE plpgsql AS $$
 BEGIN
   IF upper(iuact) = 'I' AND EXISTS (SELECT 1 FROM zensatro.company
@@ -167,10 +169,12 @@ BEGIN
   END IF;
   INSERT INTO zensatro.company (firmnumber, code, oowncode, category, multiplier, instrutyp, nbaseunit, cunitofmeasurement,
     cunitoftrading, ntradeablelot, ngeneralnumerator, ngenerlorviliaminator, npricenumerator, npricedenominator, foperiod,
-    expirydate, demat, ccashsearchcode, cbloombergcode, ccusipcode, cseedolcode, creuterscode, cbondscrip)
-  VALUES (icfirmnumber, icowncode, icowncode, 'FUTOPT    ', inmultiplier, icinstrutyp, inbaseunit, icunitofmeasurement,
+    expirydate, demat, ccashsearchcode, cbloombergcode, ccusipcode, cseedolcode, creuterscode, cbondscrip, cshortname,
+    cexchangetoken, cclearingcode)
+  VALUES (icfirmnumber, icfounderlying, icowncode, 'FUTOPT    ', inmultiplier, icinstrutyp, inbaseunit, icunitofmeasurement,
     icunitoftrading, intradeablelot, ingeneralnumerator, ingeneraldenominator, inpricenumerator, inpricedenominator, inperiod,
-    idexpirydate, icdemat, iccashsearchcode, icbloombergcode, iccusipcode, icseedolcode, icreuterscode, icbondscrip);
+    idexpirydate, icdemat, iccashsearchcode, icbloombergcode, iccusipcode, icseedolcode, icreuterscode, icbondscrip, icshortname,
+    icexchangetoken, icclearingcode);
   oresult := '99Record Saved Successfully';
 END $$;
 

@@ -20,7 +20,7 @@ Partial Public Class FrmBravaNixsMaster
     Private Sub FillDataNavigator()
         Dim lcError As String = ""
         Dim lcQuery As String = ""
-        lcQuery += " select c.firmnumber as ""Firm Number"",c.oowncode as ""Own Code"", c.multiplier as ""Multiplier"", c.instrutyp as ""Instrument Type"",c.nbaseunit as ""Base Unit"","
+        lcQuery += " select c.firmnumber as ""Firm Number"",c.code as ""Code"",c.oowncode as ""Own Code"", c.multiplier as ""Multiplier"", c.instrutyp as ""Instrument Type"",c.nbaseunit as ""Base Unit"","
         lcQuery += " c.cunitofmeasurement as ""Unit of Measurement"",c.cunitoftrading as ""Unit of Trading"",c.ntradeablelot as ""Tradeable Lot"","
         lcQuery += " c.ngeneralnumerator as ""General Numarator"",c.ngenerlorviliaminator as ""General Denominator"",c.npricenumerator as ""Price Numerator"",c.foperiod as ""Period"","
         lcQuery += " c.npricedenominator as ""Price Denominator"",c.expirydate as ""Expiry Date"",c.demat as ""Demat"","
@@ -38,6 +38,7 @@ Partial Public Class FrmBravaNixsMaster
         Dim loRow = moDataTable.AsEnumerable().FirstOrDefault(Function(r) r("Own Code").ToString.Trim = Convert.ToString(pcOwnCode).Trim AndAlso
                                                                (Convert.ToString(pcFirmNumber) = "" OrElse r("Firm Number").ToString.Trim = Convert.ToString(pcFirmNumber).Trim))
         If loRow Is Nothing Then Exit Sub
+        cTxtFoUnderlying.Text = loRow("Code").ToString.Trim
         cTxtSearchCode.Text = loRow("Own Code").ToString.Trim
         cTxtContractMul.Text = loRow("Multiplier").ToString.Trim
         LeInstrumentType.EditValue = loRow("Instrument Type").ToString.Trim
@@ -165,6 +166,10 @@ Partial Public Class FrmBravaNixsMaster
                 .Add("icseedolcode¥I¥C¥" & cTxtSeedol.Text.Trim)
                 .Add("icreuterscode¥I¥C¥" & cTxtReuters.Text.Trim)
                 .Add("icbondscrip¥I¥C¥" & If(chkExcludeSTT.Checked, "Y", "N"))
+                .Add("icfounderlying¥I¥C¥" & cTxtFoUnderlying.Text.Trim)
+                .Add("icshortname¥I¥C¥" & ctxtShortScripName.Text.Trim)
+                .Add("icexchangetoken¥I¥C¥" & ctxtexchangetoken.Text.Trim)
+                .Add("icclearingcode¥I¥C¥" & ctxtClearingCode.Text.Trim)
             End With
             lcResult = LD_ExecProcedure("ZENSATRO.SP_BRAVANIXSMARKET", loParam, gcUserId, gcUserPass, gcDataString(0), 1)
             If lcResult.Substring(0, 2) <> "99" Then

@@ -441,8 +441,9 @@ Public Class OtherMastersTests
     End Sub
 
     ''' <summary>
-    ''' The derivatives market through its toolbar: add a derivative for the ticked firm and save, find it with
-    ''' Browse, change its multiplier, export the company list, delete it from all firms, exit.
+    ''' The derivatives market through its toolbar: add a derivative for the ticked firm and save (its short scrip name and
+    ''' F and O underlying too), find it with Browse, change its multiplier, export the company list, delete it from all
+    ''' firms, exit.
     ''' </summary>
     <Fact>
     Public Sub DerivativeIsAddedFoundModifiedAndDeletedThroughItsToolbar()
@@ -450,6 +451,8 @@ Public Class OtherMastersTests
         Dim screen = opened.Screen
         Try
             Click(screen, "Add")
+            Type(screen, "ctxtShortScripName", "NIFTY JAN")
+            Type(screen, "cTxtFoUnderlying", "NIFTY")
             Type(screen, "cTxtSearchCode", "NIFTYFUT")
             Type(screen, "cTxtContractMul", "50")
             Type(screen, "SpContractPeriod", "1")
@@ -461,15 +464,16 @@ Public Class OtherMastersTests
             OnCell(firms, 0, "Select", Nothing, Keys.Space)
             OnCell(firms, 1, "Select", Nothing, Keys.Space, Keys.Space)
             Assert.Equal({"Do you want to save this Record ?", "Record Saved Successfully"}, Click(screen, "Save"))
-            Dim stored = Rows("select firmnumber, multiplier, instrutyp, ccashsearchcode, expirydate from company where oowncode = 'NIFTYFUT' and category = 'FUTOPT    '")
+            Dim stored = Rows("select firmnumber, multiplier, instrutyp, ccashsearchcode, expirydate, cshortname, code from company where oowncode = 'NIFTYFUT' and category = 'FUTOPT    '")
             Assert.Equal(1, stored.Rows.Count)
-            Assert.Equal({"1", "50", "FUTIDX", "RELIANCE"}, {CStr(stored.Rows(0)(0)), CStr(stored.Rows(0)(1)), CStr(stored.Rows(0)(2)), CStr(stored.Rows(0)(3))})
+            Assert.Equal({"1", "50", "FUTIDX", "RELIANCE", "NIFTY JAN", "NIFTY"}, {CStr(stored.Rows(0)(0)), CStr(stored.Rows(0)(1)), CStr(stored.Rows(0)(2)), CStr(stored.Rows(0)(3)), CStr(stored.Rows(0)(5)), CStr(stored.Rows(0)(6))})
             Assert.Equal(New Date(2027, 1, 28), CDate(stored.Rows(0)(4)))
 
             Type(screen, "cTxtSearchCode", "")
             Click(screen, "Browse", pick:="1")
             Assert.Equal("NIFTYFUT", CStr(Member(screen, "cTxtSearchCode").Text))
             Assert.Equal("50", CStr(Member(screen, "cTxtContractMul").Text))
+            Assert.Equal({"NIFTY JAN", "NIFTY"}, {CStr(Member(screen, "ctxtShortScripName").Text), CStr(Member(screen, "cTxtFoUnderlying").Text)})
 
             Click(screen, "Edit")
             Type(screen, "cTxtContractMul", "75")
