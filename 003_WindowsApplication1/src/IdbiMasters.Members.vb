@@ -122,7 +122,7 @@ Partial Public Class frmidbiteamleaderagentmast
                 Case "Refresh" : RaiseEvent frmRefresh()
                 Case "Delete" : RaiseEvent frmDelete()
                 Case "Browse" : RaiseEvent frmBrowse()
-                Case "Find" : RaiseEvent frmFind()
+                Case "Search" : RaiseEvent frmFind()
                 Case "Exit" : RaiseEvent frmExit()
                 Case "Excel" : RaiseEvent frmExcel()
             End Select
@@ -350,7 +350,7 @@ Partial Public Class frmidbidsamast
                 Case "Refresh" : RaiseEvent frmRefresh()
                 Case "Delete" : RaiseEvent frmDelete()
                 Case "Browse" : RaiseEvent frmBrowse()
-                Case "Find" : RaiseEvent frmFind()
+                Case "Search" : RaiseEvent frmFind()
                 Case "Exit" : RaiseEvent frmExit()
                 Case "Excel" : RaiseEvent frmExcel()
             End Select
@@ -544,7 +544,7 @@ Partial Public Class frmidbiagentmast
                 Case "Refresh" : RaiseEvent frmRefresh()
                 Case "Delete" : RaiseEvent frmDelete()
                 Case "Browse" : RaiseEvent frmBrowse()
-                Case "Find" : RaiseEvent frmFind()
+                Case "Search" : RaiseEvent frmFind()
                 Case "Exit" : RaiseEvent frmExit()
                 Case "Excel" : RaiseEvent frmExcel()
             End Select
@@ -728,7 +728,7 @@ Partial Public Class frmidbifranchiseemast
                 Case "Refresh" : RaiseEvent frmRefresh()
                 Case "Delete" : RaiseEvent frmDelete()
                 Case "Browse" : RaiseEvent frmBrowse()
-                Case "Find" : RaiseEvent frmFind()
+                Case "Search" : RaiseEvent frmFind()
                 Case "Exit" : RaiseEvent frmExit()
                 Case "Excel" : RaiseEvent frmExcel()
             End Select
@@ -897,6 +897,7 @@ Partial Public Class frmidbisourcebkbrmast
                 Case "Save" : OnSave()
                 Case "Delete" : OnDelete()
                 Case "Browse" : OnBrowse()
+                Case "Search" : OnFind()
                 Case "Exit" : OnExit()
                 Case "Excel" : FrmSpreadSheet.ShowDocument(LD_DataTable(" Select * from tblidbisourcebkbr ", gcUserId, gcUserPass, gcDataString(0), ""), Me, True, Nothing, Nothing, False, True, False)
             End Select
@@ -1027,6 +1028,22 @@ Partial Public Class frmidbisourcebkbrmast
             .ShowDialog(Me)
             If .pcBrowRetString = String.Empty Then Exit Sub
             DisplayRecords(.pcBrowRetString)
+            DNFillDisplay.Position = .pnNetPosition
+        End With
+    End Sub
+
+    ''' <summary>The Find window over the branches, by code or name; the branch picked is shown.</summary>
+    Private Sub OnFind()
+        Dim loFind As New frmCommonSearch
+        With loFind
+            .pcSearchFormCap = "Find : NORBENO-Source Bank Branch Master Details"
+            .pcColWidth = "100,200"
+            .Height = 348
+            .SearchSQL = " Select b.cSbkbrcode as ""Branch Code"", b.cSbkbrname as ""Branch Name"" From tblidbisourcebkbr b "
+            .OrderBy = "Order by b.cSbkbrcode"
+            .SearchFiledsList = "Source Bank Branch Code§b.cSbkbrcode¥Source Bank Branch Name§b.cSbkbrname"
+            .ShowDialog(Me)
+            DisplayRecords(Split(.pcSearchRetString, "¥")(0))
             DNFillDisplay.Position = .pnNetPosition
         End With
     End Sub

@@ -186,7 +186,7 @@ Public Class frmIdbibankmast
                 RaiseEvent frmDelete()
             ElseIf e.Item.Name = "Browse" Then
                 RaiseEvent frmBrowse()
-            ElseIf e.Item.Name = "Find" Then
+            ElseIf e.Item.Name = "Search" Then
                 RaiseEvent frmFind()
             ElseIf e.Item.Name = "Exit" Then
                 RaiseEvent frmExit()

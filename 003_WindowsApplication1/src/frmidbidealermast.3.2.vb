@@ -127,7 +127,7 @@ Partial Public Class frmidbidealermast
                 If .Item.Name = "Browse" Then
                     RaiseEvent frmBrowse() : Exit Sub
                 End If
-                If .Item.Name = "Find" Then
+                If .Item.Name = "Search" Then
                     RaiseEvent frmFind() : Exit Sub
                 End If
                 If .Item.Name = "Exit" Then

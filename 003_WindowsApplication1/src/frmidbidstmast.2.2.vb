@@ -185,7 +185,7 @@ Partial Public Class frmidbidstmast
                 RaiseEvent frmDelete()
             ElseIf e.Item.Name = "Browse" Then
                 RaiseEvent frmBrowse()
-            ElseIf e.Item.Name = "Find" Then
+            ElseIf e.Item.Name = "Search" Then
                 RaiseEvent frmFind()
             ElseIf e.Item.Name = "Excel" Then
                 RaiseEvent frmExcel()

@@ -140,7 +140,7 @@ Partial Public Class frmidbiicmsdstmast
             ElseIf e.Item.Name = "Browse" Then
                 RaiseEvent frmBrowse()
 
-            ElseIf e.Item.Name = "Find" Then
+            ElseIf e.Item.Name = "Search" Then
                 RaiseEvent frmFind()
 
             ElseIf e.Item.Name = "Exit" Then

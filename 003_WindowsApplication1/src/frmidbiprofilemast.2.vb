@@ -223,7 +223,7 @@ Public Class frmidbiprofilemast
                     RaiseEvent frmDelete()
                 Case "Browse"
                     RaiseEvent frmBrowse()
-                Case "Find"
+                Case "Search"
                     RaiseEvent frmFind()
                 Case "Exit"
                     RaiseEvent frmExit()

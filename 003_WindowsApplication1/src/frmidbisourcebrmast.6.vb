@@ -296,7 +296,7 @@ Public Class frmidbisourcebrmast
                 RaiseEvent frmDelete()
             ElseIf e.Item.Name = "Browse" Then
                 RaiseEvent frmBrowse()
-            ElseIf e.Item.Name = "Find" Then
+            ElseIf e.Item.Name = "Search" Then
                 RaiseEvent frmFind()
             ElseIf e.Item.Name = "Excel" Then
                 RaiseEvent frmExcel()

@@ -11,7 +11,7 @@ Public Class IdbiMastersTests
 
     ''' <summary>
     ''' One master through its toolbar: Exit closes it; then add two records and save
-    ''' each, find the first again with Browse, change its name and save, delete the second.
+    ''' each, find the first again with Browse (and Search), change its name and save, delete the second.
     ''' </summary>
     <Theory>
     <InlineData("mnuidbiagentcategory", "frmidbiagentcatagmast", "ctxtAgentCatgCode", "ctxtAgentCatgName", "tblnorbenoagentcatg", "cagentcatgcode", "cagentcatgname", "AC1", "AC2", "Retail", "Corporate", "Retailers")>
@@ -68,6 +68,12 @@ Public Class IdbiMastersTests
             Assert.Equal(changedText, CStr(Rows($"select {nameColumn} from {table} where {codeColumn} = '{first}'").Rows(0)(0)))
             ' Where the toolbar offers Excel, the export window lists the master with the changed name.
             If OtherMastersTests.HasButton(screen, "Excel") Then Assert.Contains(changedText, OtherMastersTests.Click(screen, "Excel"))
+            ' Where the toolbar offers Search, its Find window finds the first by its code while the second shows.
+            If OtherMastersTests.HasButton(screen, "Search") Then
+                OtherMastersTests.Click(screen, "Browse", pick:=second)
+                Dim searched = OtherMastersTests.Click(screen, "Search", pick:=first)
+                Assert.True(changedText = CStr(OtherMastersTests.Member(screen, nameBox).Text), String.Join("|", searched))
+            End If
 
             OtherMastersTests.Click(screen, "Browse", pick:=second)
             OtherMastersTests.Click(screen, "Delete")

@@ -67,7 +67,8 @@ Public Class OtherMastersTests
 
     ''' <summary>
     ''' Does one step as the user does and answers each window it opens: a message box with <paramref name="answer"/>
-    ''' (its text is kept), the browse window by double-clicking the row whose first cell is <paramref name="pick"/>.
+    ''' (its text is kept), the browse window by double-clicking the row whose first cell is <paramref name="pick"/>
+    ''' (the Find window once it has searched for it).
     ''' </summary>
     Friend Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing, Optional file As String = Nothing) As List(Of String)
         Dim shown As New List(Of String)
@@ -79,14 +80,16 @@ Public Class OtherMastersTests
                                    If text IsNot Nothing Then
                                        shown.Add(CStr(text.GetValue(f)))
                                        f.DialogResult = answer
-                                   ElseIf TypeOf f Is WindowsApplication1.FrmCommonBrowse Then
-                                       Dim view As DevExpress.XtraGrid.Views.Grid.GridView = f.GetType().GetProperty("grvwBrowse", Any).GetValue(f)
+                                   ElseIf TypeOf f Is WindowsApplication1.FrmCommonBrowse OrElse (f.GetType().Name = "frmCommonSearch" AndAlso pick IsNot Nothing) Then
+                                       Dim browse = TypeOf f Is WindowsApplication1.FrmCommonBrowse
+                                       ' The Find window: the user types the code into its box (its first field) and clicks Go.
+                                       If Not browse Then CType(Member(f, "ctxtSreachText"), Control).Text = pick : CType(Member(f, "cmdGo"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                                       Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Member(f, If(browse, "grvwBrowse", "grvwSearch"))
                                        Dim row = Enumerable.Range(0, view.RowCount).Where(Function(r) CStr(view.GetRowCellValue(r, view.Columns(0))) = pick).DefaultIfEmpty(-1).First()
                                        shown.Add(f.Text)
                                        If row < 0 Then f.Close() : Continue For
                                        view.FocusedRowHandle = row
-                                       Dim grid = f.Controls.Find("grconBrowse", True).Single()
-                                       Dim rows = grid.Controls.OfType(Of DataGridView)().Single()
+                                       Dim rows = view.GridControl.Controls.OfType(Of DataGridView)().Single()
                                        GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(rows, {EventArgs.Empty})
                                    ElseIf f.GetType().Name = "FrmSpreadSheet" Then
                                        ' The export window: its sheet's texts, as the user reads them.
