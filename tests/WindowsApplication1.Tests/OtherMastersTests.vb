@@ -67,7 +67,8 @@ Public Class OtherMastersTests
 
     ''' <summary>
     ''' Does one step as the user does and answers each window it opens: a message box with <paramref name="answer"/>
-    ''' (its text is kept), the browse window by double-clicking the row whose first cell is <paramref name="pick"/>.
+    ''' (its text is kept), the browse window by double-clicking the row whose first cell is <paramref name="pick"/>
+    ''' (the Find window once it has searched for it).
     ''' </summary>
     Friend Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing, Optional file As String = Nothing) As List(Of String)
         Dim shown As New List(Of String)
@@ -79,14 +80,16 @@ Public Class OtherMastersTests
                                    If text IsNot Nothing Then
                                        shown.Add(CStr(text.GetValue(f)))
                                        f.DialogResult = answer
-                                   ElseIf TypeOf f Is WindowsApplication1.FrmCommonBrowse Then
-                                       Dim view As DevExpress.XtraGrid.Views.Grid.GridView = f.GetType().GetProperty("grvwBrowse", Any).GetValue(f)
+                                   ElseIf TypeOf f Is WindowsApplication1.FrmCommonBrowse OrElse (f.GetType().Name = "frmCommonSearch" AndAlso pick IsNot Nothing) Then
+                                       Dim browse = TypeOf f Is WindowsApplication1.FrmCommonBrowse
+                                       ' The Find window: the user types the code into its box (its first field) and clicks Go.
+                                       If Not browse Then CType(Member(f, "ctxtSreachText"), Control).Text = pick : CType(Member(f, "cmdGo"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                                       Dim view As DevExpress.XtraGrid.Views.Grid.GridView = Member(f, If(browse, "grvwBrowse", "grvwSearch"))
                                        Dim row = Enumerable.Range(0, view.RowCount).Where(Function(r) CStr(view.GetRowCellValue(r, view.Columns(0))) = pick).DefaultIfEmpty(-1).First()
                                        shown.Add(f.Text)
                                        If row < 0 Then f.Close() : Continue For
                                        view.FocusedRowHandle = row
-                                       Dim grid = f.Controls.Find("grconBrowse", True).Single()
-                                       Dim rows = grid.Controls.OfType(Of DataGridView)().Single()
+                                       Dim rows = view.GridControl.Controls.OfType(Of DataGridView)().Single()
                                        GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(rows, {EventArgs.Empty})
                                    ElseIf f.GetType().Name = "FrmSpreadSheet" Then
                                        ' The export window: its sheet's texts, as the user reads them.
@@ -441,8 +444,9 @@ Public Class OtherMastersTests
     End Sub
 
     ''' <summary>
-    ''' The derivatives market through its toolbar: add a derivative for the ticked firm and save, find it with
-    ''' Browse, change its multiplier, export the company list, delete it from all firms, exit.
+    ''' The derivatives market through its toolbar: add a derivative for the ticked firm and save (its short scrip name and
+    ''' F and O underlying too), find it with Browse, change its multiplier, export the company list, delete it from all
+    ''' firms, exit.
     ''' </summary>
     <Fact>
     Public Sub DerivativeIsAddedFoundModifiedAndDeletedThroughItsToolbar()
@@ -450,6 +454,8 @@ Public Class OtherMastersTests
         Dim screen = opened.Screen
         Try
             Click(screen, "Add")
+            Type(screen, "ctxtShortScripName", "NIFTY JAN")
+            Type(screen, "cTxtFoUnderlying", "NIFTY")
             Type(screen, "cTxtSearchCode", "NIFTYFUT")
             Type(screen, "cTxtContractMul", "50")
             Type(screen, "SpContractPeriod", "1")
@@ -461,15 +467,16 @@ Public Class OtherMastersTests
             OnCell(firms, 0, "Select", Nothing, Keys.Space)
             OnCell(firms, 1, "Select", Nothing, Keys.Space, Keys.Space)
             Assert.Equal({"Do you want to save this Record ?", "Record Saved Successfully"}, Click(screen, "Save"))
-            Dim stored = Rows("select firmnumber, multiplier, instrutyp, ccashsearchcode, expirydate from company where oowncode = 'NIFTYFUT' and category = 'FUTOPT    '")
+            Dim stored = Rows("select firmnumber, multiplier, instrutyp, ccashsearchcode, expirydate, cshortname, code from company where oowncode = 'NIFTYFUT' and category = 'FUTOPT    '")
             Assert.Equal(1, stored.Rows.Count)
-            Assert.Equal({"1", "50", "FUTIDX", "RELIANCE"}, {CStr(stored.Rows(0)(0)), CStr(stored.Rows(0)(1)), CStr(stored.Rows(0)(2)), CStr(stored.Rows(0)(3))})
+            Assert.Equal({"1", "50", "FUTIDX", "RELIANCE", "NIFTY JAN", "NIFTY"}, {CStr(stored.Rows(0)(0)), CStr(stored.Rows(0)(1)), CStr(stored.Rows(0)(2)), CStr(stored.Rows(0)(3)), CStr(stored.Rows(0)(5)), CStr(stored.Rows(0)(6))})
             Assert.Equal(New Date(2027, 1, 28), CDate(stored.Rows(0)(4)))
 
             Type(screen, "cTxtSearchCode", "")
             Click(screen, "Browse", pick:="1")
             Assert.Equal("NIFTYFUT", CStr(Member(screen, "cTxtSearchCode").Text))
             Assert.Equal("50", CStr(Member(screen, "cTxtContractMul").Text))
+            Assert.Equal({"NIFTY JAN", "NIFTY"}, {CStr(Member(screen, "ctxtShortScripName").Text), CStr(Member(screen, "cTxtFoUnderlying").Text)})
 
             Click(screen, "Edit")
             Type(screen, "cTxtContractMul", "75")
