@@ -475,6 +475,7 @@ Namespace DevExpress.XtraEditors
     Public Class TextEdit
         Inherits BaseEdit
         Private _showing As Boolean
+        Private _entering As Boolean
 
         Public Sub New()
             Dim box As New TextBoxMaskBox With {.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
@@ -484,7 +485,13 @@ Namespace DevExpress.XtraEditors
             AddHandler box.KeyPress, AddressOf BoxKeyPress
             AddHandler box.KeyDown, AddressOf BoxKeyDown
             AddHandler box.Validating, Sub(s, e) If Not Properties.Mask.Accepts(box.Text, True) Then e.Cancel = Not InvalidValueAccepted(box.Text)
-            AddHandler box.Enter, Sub() UpdateDisplay()
+            ' Mono raises Enter before the box has the focus: it shows the value as a focused box does (no value: no text, as
+            ' the NullText is never text), so that typing does not go in after the NullText.
+            AddHandler box.Enter, Sub()
+                                      _entering = True
+                                      UpdateDisplay()
+                                      _entering = False
+                                  End Sub
             ' Typed text becomes the value as the box is left, before it shows the value again (Leave comes before Validating);
             ' as the focus then goes (Mono moves it after the checks), it shows the value as an editor without the focus does
             ' (no value: its NullText). A box whose leave was refused, or whose focus a message box took, is not left.
@@ -572,16 +579,19 @@ Namespace DevExpress.XtraEditors
             If Not TakesTextWhileTyping Then ChangeEditValue(ParseText(MaskBox.Text), True)
         End Sub
 
-        ''' <summary>Shows the value: edit format while focused, display format otherwise.</summary>
+        ''' <summary>Shows the value: edit format while focused (no value: no text), display format otherwise.</summary>
         Protected Overrides Sub UpdateDisplay()
             If MaskBox Is Nothing Then Return
             Dim shown As String
-            If MaskBox.Focused AndAlso Not String.IsNullOrEmpty(Properties.EditFormat.FormatString) Then
+            Dim focused = MaskBox.Focused OrElse _entering
+            If focused AndAlso Not String.IsNullOrEmpty(Properties.EditFormat.FormatString) Then
                 shown = Properties.EditFormat.GetDisplayText(EditValue)
-            ElseIf MaskBox.Focused AndAlso (EditValue Is Nothing OrElse TypeOf EditValue Is DBNull) Then
+            ElseIf focused AndAlso (EditValue Is Nothing OrElse TypeOf EditValue Is DBNull) Then
                 shown = ""
             Else
                 shown = DisplayText(EditValue)
+                ' Nor the NullText that a look-up shows for a value that no row holds (a code box cleared with "").
+                If focused AndAlso shown = Properties.NullText Then shown = ""
             End If
             If shown <> MaskBox.Text Then
                 _showing = True

@@ -138,6 +138,31 @@ Public Class IdbiMastersTests
         End Try
     End Sub
 
+    ''' <summary>Issue 68 item 4: a region code typed into the city master's look-up, entered with Tab from the name box
+    ''' (no value, its NullText " "), is taken: its name fills and the city is saved with it.</summary>
+    <Fact>
+    Public Sub CityMasterTakesARegionCodeTypedAfterTab()
+        Dim opened = OtherMastersTests.Opened("mnuNorbenoCity", "frmidbicitymast")
+        Dim screen = opened.Screen
+        Try
+            OtherMastersTests.Click(screen, "Add")
+            OtherMastersTests.Type(screen, "ctxtNORBENOCityCode", "MRG")
+            Dim name As DevExpress.XtraEditors.TextEdit = OtherMastersTests.Member(screen, "ctxtNORBENOCityName")
+            Dim region As DevExpress.XtraEditors.LookUpEdit = OtherMastersTests.Member(screen, "leNORBENORegionCode")
+            OtherMastersTests.ClickIn(name.MaskBox)
+            Dim shown = OtherMastersTests.Doing(Sub()
+                                                    OtherMastersTests.TypeAndTab(name.MaskBox, "MARGAO")
+                                                    OtherMastersTests.TypeAndTab(region.MaskBox, "NR")
+                                                End Sub, DialogResult.OK)
+            Assert.True(shown.Count = 0, String.Join("|", shown))
+            Assert.Equal("NORTH REGION", CStr(OtherMastersTests.Member(screen, "ctxtNORBENORegionName").Text))
+            Assert.Contains("Record Saved Successfully", OtherMastersTests.Click(screen, "Save"))
+            Assert.Equal("NR", CStr(Rows("select cregioncode from tblnorbenocity where ccitycode = 'MRG'").Rows(0)(0)))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>Escape in the source bank branch master's Add drops the entry typed: its fields close and the first branch shows.</summary>
     <Fact>
     Public Sub SourceBankBranchEscapeDropsAnEntry()

@@ -161,6 +161,14 @@ Public Class OtherMastersTests
         Next
     End Sub
 
+    ''' <summary>Types the text into a box key by key, as Mono hands typed characters on to it, then leaves it with Tab.</summary>
+    Friend Shared Sub TypeAndTab(box As Control, text As String)
+        For Each c In text
+            GetType(Control).GetMethod("WndProc", Any).Invoke(box, {Message.Create(box.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+        Next
+        GetType(Control).GetMethod("ProcessDialogKey", Any).Invoke(box, {Keys.Tab})
+    End Sub
+
     ''' <summary>Ticks the check cell (of that data column) of a grid's row as the user does, with one click in the cell
     ''' beside its box.</summary>
     Friend Shared Sub Tick(grid As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer, column As String)
