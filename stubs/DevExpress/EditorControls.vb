@@ -536,11 +536,13 @@ Namespace DevExpress.XtraEditors.Mask
             If String.IsNullOrEmpty(text) Then Return True
             Select Case MaskType
                 Case MaskType.Numeric
-                    Dim allowed = "0123456789" & Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & "-"
-                    If Not text.All(Function(ch) allowed.Contains(ch)) Then Return False
+                    ' The text that the mask's own format shows ("c2": currency symbol and group separators) is taken too.
+                    Dim f = Globalization.CultureInfo.CurrentCulture.NumberFormat
+                    Dim allowed = "0123456789" & f.NumberDecimalSeparator & "-"
+                    If Not text.Replace(f.CurrencySymbol, "").Replace(f.NumberGroupSeparator, "").All(Function(ch) allowed.Contains(ch)) Then Return False
                     If Not complete Then Return True
                     Dim d As Decimal
-                    Return Decimal.TryParse(text, d)
+                    Return Decimal.TryParse(text, Globalization.NumberStyles.Currency, Nothing, d)
                 Case MaskType.RegEx, MaskType.Regular
                     If String.IsNullOrEmpty(EditMask) Then Return True
                     ' The library's masks have no back-references: an escaped digit ("\8") is that digit.

@@ -561,7 +561,7 @@ Namespace DevExpress.XtraEditors
             Select Case Properties.Mask.MaskType
                 Case MaskType.Numeric
                     Dim d As Decimal
-                    If Decimal.TryParse(text, d) Then Return d
+                    If Decimal.TryParse(text, Globalization.NumberStyles.Currency, Nothing, d) Then Return d
                     Return Nothing
                 Case MaskType.DateTime, MaskType.DateTimeAdvancingCaret
                     Dim d As Date

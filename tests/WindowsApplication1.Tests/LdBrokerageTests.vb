@@ -255,6 +255,28 @@ Public Class LdBrokerageTests
         End Try
     End Sub
 
+    ''' <summary>Issue 68 item 5: the normal brokerage's minimum (numeric mask "c2") shows an amount typed in the mask's format
+    ''' as it is left with Tab, is entered and left again, and the save keeps its text.</summary>
+    <Fact>
+    Public Sub NormalBrokerageMinimumTakesATypedAmount()
+        Dim menu As WindowsApplication1.frmMenu = Nothing
+        Dim screen = OpenedAfterLogIn("mnuJobBrok", menu)
+        Try
+            AnsweringYes(Sub() Click(Toolbar(screen), "Add"))
+            Dim minimum = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "dtxtminbrok")
+            For Each typed In {"25", ""}
+                OtherMastersTests.ClickIn(minimum.MaskBox)
+                OtherMastersTests.TypeAndTab(minimum.MaskBox, typed)
+                Assert.False(minimum.ContainsFocus, minimum.ErrorText)
+                Assert.Equal(25D.ToString("c2"), minimum.Text)
+            Next
+            Assert.Contains("Record Saved Successfully", SavedAs(screen, "NB05", "ctxtBrokCode", "ctxtBrokName", "NORMAL FIVE"))
+            Assert.Equal(25D.ToString("c2"), Scalar("SELECT nminbrok FROM zensatro.tblldcmbrokerage WHERE cbrokcode = 'NB05'"))
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
     ''' <summary>Issue 64 item 5: the terminal brokerage's row holds the values typed, its default as Y.</summary>
     <Fact>
     Public Sub TerminalBrokerageKeepsTheValuesTyped()
