@@ -258,6 +258,9 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim col As DataGridViewColumn
                 If TypeOf c.ColumnEdit Is RepositoryItemCheckEdit OrElse (c.ColumnEdit Is Nothing AndAlso FieldType(c.FieldName) Is GetType(Boolean)) Then
                     col = New DataGridViewCheckBoxColumn With {.CellTemplate = New GridCheckCell}
+                ElseIf TypeOf c.ColumnEdit Is RepositoryItemPictureEdit OrElse TypeOf c.ColumnEdit Is RepositoryItemImageEdit Then
+                    ' A picture editor's column draws its pictures, kept as an Image or as its bytes (PictureStoreMode.ByteArray).
+                    col = New DataGridViewImageColumn With {.ImageLayout = DataGridViewImageCellLayout.Zoom}
                 Else
                     col = New DataGridViewTextBoxColumn()
                 End If
@@ -354,9 +357,18 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim c = ColumnOf(e.ColumnIndex)
             If c Is Nothing OrElse e.RowIndex < 0 OrElse TypeOf Dgv.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then Return
             If Not IsBound(c) Then e.Value = GetRowCellValue(e.RowIndex, c)
-            e.Value = CellText(e.RowIndex, c, e.Value)
+            If TypeOf Dgv.Columns(e.ColumnIndex) Is DataGridViewImageColumn Then
+                e.Value = If(TypeOf e.Value Is Byte(), _pictures.GetValue(CType(e.Value, Byte()), Function(b) Image.FromStream(New IO.MemoryStream(b))), If(TryCast(e.Value, Image), NoPicture))
+            Else
+                e.Value = CellText(e.RowIndex, c, e.Value)
+            End If
             e.FormattingApplied = True
         End Sub
+
+        ''' <summary>The pictures that a picture column's bytes gave, read once while those bytes are kept; a cell with
+        ''' none shows a blank one (the grid view draws a cross for no image).</summary>
+        Private ReadOnly _pictures As New Runtime.CompilerServices.ConditionalWeakTable(Of Byte(), Image)
+        Private Shared ReadOnly NoPicture As New Bitmap(1, 1)
 
         ''' <summary>Text typed in a look-up column's cell that is none of its editor's values picks the first of its rows
         ''' whose shown text begins with it, and the cell keeps that row's value, as the library's in-place look-up does.</summary>

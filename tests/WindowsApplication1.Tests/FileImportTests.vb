@@ -241,7 +241,7 @@ Public Class FileImportTests
     ''' <summary>
     ''' Client Signature Import: Refresh lists today's accounts a holder a row (a merged one under the code it went into);
     ''' Import with none ticked is refused, then fetches each ticked holder's signature (code_holder.TIFF) from the sign
-    ''' parameters' FTP server and keeps it (sp_DalvezoSignImport, db/183).
+    ''' parameters' FTP server, keeps it (sp_DalvezoSignImport, db/183) and shows it in its row.
     ''' </summary>
     <Fact>
     Public Sub SignatureImportKeepsTheTickedHoldersSignatures()
@@ -281,6 +281,10 @@ Public Class FileImportTests
                                             End Sub)
             Assert.Empty(shown)
             Assert.Equal({"Success.", "Success."}, {info("SIGN01"), info("SIGN92")})
+            ' Each row shows its signature as a picture in its Sign cell, which keeps the picture's bytes.
+            Dim cells = grid.GridControl.Controls.OfType(Of DataGridView)().Single()
+            Dim picture = Function(c As String) cells.Rows(rows.First(Function(r) code(r) = c)).Cells.Cast(Of DataGridViewCell)().Single(Function(x) x.OwningColumn.DataPropertyName = "Sign").FormattedValue
+            Assert.All({picture("SIGN01"), picture("SIGN92")}, Sub(p) Assert.Equal(New Drawing.Size(40, 20), Assert.IsAssignableFrom(Of Drawing.Image)(p).Size))
             Dim kept = OtherMastersTests.Rows("select m.cclientcode, s.csignatureimported, m.cldsignscanned, length(s.pscannedimage) > 0 from tblldclsignature s join tblclmast m on m.ncommonclientnumber = s.ncommonclientnumber where m.cclientcode like 'SIGN0%' order by 1")
             Assert.Equal({"SIGN01:Y:Y:True", "SIGN02:Y:Y:True"}, kept.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToArray())
         Finally
