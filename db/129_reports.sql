@@ -809,7 +809,8 @@ INSERT INTO dpcdsl.tbldpstatuslookup (cdpstatus, cdpstatusdescription) VALUES ('
 INSERT INTO dpcdsl.tblcustomerstatuslookup (ncustomerstatuscode, ccustomerstatus) VALUES (1, 'Individual');
 INSERT INTO dpcdsl.tblcustomersubstatuslookup (ncustomerstatuscode, ncustomersubstatuscode, ccustomerstatus) VALUES
 (1, 1, 'Individual Resident');
-INSERT INTO zensatro.tblclacccategory (ccategorycode, ccategorydesc, nrisklevel) VALUES ('MED', 'Medium risk', 2);
+INSERT INTO zensatro.tblclacccategory (ccategorycode, ccategorydesc, nrisklevel, nindreviewperiod, nnonindreviewperiod) VALUES
+('MED', 'Medium risk', 2, 18, 9);
 -- A CDSL client (Trading + DP) with its second holder, dividend, charge, default and one more trading bank, KRA UID,
 -- relationship id and CDD risk; an NSDL client (Standalone DP) with its dividend bank.
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, naccounttype, cclientstatus) VALUES

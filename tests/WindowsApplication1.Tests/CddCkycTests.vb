@@ -139,8 +139,8 @@ Public Class CddCkycTests
 
     ''' <summary>
     ''' CDD Modification: Refresh lists every CDD row linked to the PAN through common client numbers, however far; the
-    ''' risk type chosen for the ticked rows records the category change and the next review (12 months for an individual,
-    ''' 6 for a non-individual), PEP Y marks the PAN's own rows Y and the others C; Save sends the file by FTP and
+    ''' risk type chosen for the ticked rows records the category change and the next review (the seeded MED's 18 months for
+    ''' an individual, 9 for a non-individual), PEP Y marks the PAN's own rows Y and the others C; Save sends the file by FTP and
     ''' sp_cmcddmodification keeps it.
     ''' </summary>
     <Fact>
@@ -158,9 +158,9 @@ Public Class CddCkycTests
                          Enumerable.Range(0, grid.RowCount).Select(Function(r) grid.GetRowCellValue(r, "ClientCode") & ":" & grid.GetRowCellValue(r, "PanNo")).OrderBy(Function(x) x).ToArray())
             OtherMastersTests.Click(screen, "Edit")
             OtherMastersTests.Member(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkselectall").Checked = True
-            Assert.Empty(Choose(screen, "LeRiskType", "CDDHIGH"))
+            Assert.Empty(Choose(screen, "LeRiskType", "MED"))
             Assert.Empty(Choose(screen, "LePEP", "Y"))
-            Assert.All(listed("RiskType"), Sub(v) Assert.Equal("CDDHIGH", v))
+            Assert.All(listed("RiskType"), Sub(v) Assert.Equal("MED", v))
             Assert.All(listed("Old Risk Type"), Sub(v) Assert.Equal("CDDLOW", v))
             Using ftp As New AdminUtilitiesTests.FtpReceiver()
                 shown = OtherMastersTests.Click(screen, "Save")
@@ -169,8 +169,8 @@ Public Class CddCkycTests
             Assert.Equal({"Do You Want To Save", "4 CDD Record(s) Modified"}, shown)
             Dim kept = OtherMastersTests.Rows("select ncommonclientnumber || ':' || cpannumber || ':' || crisktype || ':' || cpepflag || ':' || cpeppan || ':' || ccategorychangepanflag || ':' || coldrisktype || ':' || to_char(dnextreviewdate, 'YYYY-MM-DD') from tblclcdddetails where ncommonclientnumber between :a and :b order by 1", 1551, 1553)
             Dim due = Function(months As Integer) Today.AddMonths(months).ToString("yyyy-MM-dd")
-            Assert.Equal({"1551:AAAPC1551A:CDDHIGH:Y:AAAPC1551A:Y:CDDLOW:" & due(12), "1552:AAAPC1551A:CDDHIGH:Y:AAAPC1551A:Y:CDDLOW:" & due(12),
-                          "1552:AAAPC1552B:CDDHIGH:C:AAAPC1551A:Y:CDDLOW:" & due(12), "1553:AAAPC1552B:CDDHIGH:C:AAAPC1551A:Y:CDDLOW:" & due(6)},
+            Assert.Equal({"1551:AAAPC1551A:MED:Y:AAAPC1551A:Y:CDDLOW:" & due(18), "1552:AAAPC1551A:MED:Y:AAAPC1551A:Y:CDDLOW:" & due(18),
+                          "1552:AAAPC1552B:MED:C:AAAPC1551A:Y:CDDLOW:" & due(18), "1553:AAAPC1552B:MED:C:AAAPC1551A:Y:CDDLOW:" & due(9)},
                          kept.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
             Assert.Equal("CDDLOW", CStr(OtherMastersTests.Rows("select crisktype from tblclcdddetails where ncommonclientnumber = :a", 1554).Rows(0)(0)))
             Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Click(screen, "Exit"))
