@@ -1603,6 +1603,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Protected Overrides Function GetValue(rowIndex As Integer) As Object
             Dim v = MyBase.GetValue(rowIndex)
             If TypeOf v Is Boolean OrElse TypeOf v Is CheckState Then Return v
+            ' A number under a Boolean ValueChecked (a query's 0 or 1) is ticked where it is not 0.
+            If TypeOf CheckValue(True) Is Boolean AndAlso IsNumeric(v) Then Return CBool(v) = CBool(CheckValue(True))
             Return ListSource.SameValue(v, CheckValue(True))
         End Function
 

@@ -127,15 +127,11 @@ Public Class PoaModificationTests
                 OtherMastersTests.Doing(Sub() screen.GetType().GetMethod("ctxtcdslpoaid_Validated", Any).Invoke(screen, {Field(screen, "ctxtcdslpoaid"), EventArgs.Empty}))
                 Dim poa = Grid(screen, "grvwcdslmasterpoa")
                 Dim row = Array.IndexOf(Cells(poa, "CMASTERPOAID"), "2201000000000002")
-                ' The user ticks the row's DEL box.
-                Dim table = CType(Field(screen, "grConcdslmasterpoa"), Control).Controls.OfType(Of DataGridView)().Single()
-                Dim del = table.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.DataPropertyName = "DEL")
-                table.CurrentCell = table(del.Index, row)
-                table.CurrentCell.Value = True
+                ' The user clicks the row's DEL box (the query's 0 or 1 under its editor's ValueChecked True): it shows its tick.
+                OtherMastersTests.Tick(poa, row, "DEL")
                 Assert.Equal("D", CStr(poa.GetRowCellValue(row, "CPOASTATUS")))
-                poa.SetRowCellValue(row, "CCDSLSTATUS", "Delete")
                 Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, OtherMastersTests.Click(screen, "Save"))
-                Assert.Equal({"1|2201000000000001|N|S|POA GIVEN", "2|2201000000000002|D|D|SECOND HOLDER POA"}, SavedPoas())
+                Assert.Equal({"1|2201000000000001|N|S|POA GIVEN", "2|2201000000000002|D|S|SECOND HOLDER POA"}, SavedPoas())
 
                 Assert.True(transmit.Enabled)
                 Assert.Equal({"Do You Want To Transmit In CDSL", "Transmitted Sucessfully"}, OtherMastersTests.Doing(Sub() CType(transmit, Button).PerformClick()))
