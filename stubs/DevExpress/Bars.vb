@@ -911,7 +911,7 @@ Namespace DevExpress.XtraBars
         ''' says: once the form shows, each control beside the docks takes its place again (from the back, so that the
         ''' order stays), and those that the form puts over its bars show above them. A top bar whose items would run
         ''' under such a control ends where the control begins and wraps its other items into a row below, growing its
-        ''' dock (and the user control that holds it); one whose items run past the form's edge goes on in a row below.</summary>
+        ''' dock (and the user control that holds it); one whose items run past the form's edge goes on in a row below, with room made for it.</summary>
         Private Sub Restack()
             For Each parent In DockControls.Select(Function(d) d.Parent).Where(Function(p) p IsNot Nothing).Distinct().ToList()
                 For Each c In parent.Controls.Cast(Of Control)().Reverse().ToList()
@@ -927,9 +927,12 @@ Namespace DevExpress.XtraBars
                 Dim firstEnd = ends.Min()
                 Dim over = dock.Parent.Controls.Cast(Of Control)().Where(Function(c) c.Dock = DockStyle.None AndAlso c.Visible AndAlso c.Left >= firstEnd AndAlso c.Bounds.IntersectsWith(dock.Bounds)).ToList()
                 If over.Count = 0 Then
+                    Dim height = dock.Height
                     For Each strip In strips.Where(Function(t) t.Visible)
                         WrapPastEdge(strip, dock.Parent.ClientSize.Width - dock.Left)
                     Next
+                    dock.PerformLayout()
+                    If dock.Height > height Then MakeRoom(dock)
                     Continue For
                 End If
                 Dim limit = over.Min(Function(c) c.Left)
@@ -942,6 +945,25 @@ Namespace DevExpress.XtraBars
                 dock.PerformLayout()
                 Dim host = dock.Parent
                 If Not TypeOf host Is Form AndAlso host.Dock = DockStyle.Top AndAlso dock.Height > before Then host.Height += dock.Height - before
+            Next
+        End Sub
+
+        ''' <summary>Where the rows that a bar wrapped into cover what its form placed just below the bar (the NORBENO DST
+        ''' master's first group, which hid its Exit), the form grows, and its controls move down, by as much.</summary>
+        Private Shared Sub MakeRoom(dock As BarDockControl)
+            Dim form = TryCast(dock.Parent, Form)
+            Dim placed = dock.Parent.Controls.Cast(Of Control)().Where(Function(c) c.Dock = DockStyle.None).ToList()
+            Dim covered = placed.Where(Function(c) c.Visible AndAlso c.Bounds.IntersectsWith(dock.Bounds)).ToList()
+            If form Is Nothing OrElse form.WindowState <> FormWindowState.Normal OrElse covered.Count = 0 Then Return
+            Dim shift = dock.Bottom - covered.Min(Function(c) c.Top)
+            form.Height += shift
+            ' The form's growth has moved the controls anchored to its bottom (and stretched those anchored to both edges).
+            For Each c In placed
+                If (c.Anchor And AnchorStyles.Bottom) = 0 Then
+                    c.Top += shift
+                ElseIf (c.Anchor And AnchorStyles.Top) <> 0 Then
+                    c.SetBounds(c.Left, c.Top + shift, c.Width, c.Height - shift)
+                End If
             Next
         End Sub
 

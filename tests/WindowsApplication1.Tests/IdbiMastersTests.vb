@@ -157,6 +157,27 @@ Public Class IdbiMastersTests
         End Try
     End Sub
 
+    ''' <summary>The DST master's toolbar runs past its window's edge: each of its eight items, Exit in the row the bar wraps
+    ''' into, is what the window shows at that item's place (not its first group), and a click on Exit closes it.</summary>
+    <Fact>
+    Public Sub DstMasterShowsEveryToolbarItemAndExitCloses()
+        Dim opened = OtherMastersTests.Opened("mnuNorbenoDST", "frmidbidstmast")
+        Dim screen = opened.Screen
+        Try
+            Dim dock = screen.Controls.OfType(Of DevExpress.XtraBars.BarDockControl)().Single(Function(d) d.Dock = DockStyle.Top)
+            Dim items = dock.Controls.OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)().Select(Function(i) (Strip:=t, Item:=i))).ToList()
+            Assert.Equal(8, items.Count)
+            For Each i In items
+                Dim at = New Drawing.Point(dock.Left + i.Strip.Left + i.Item.Bounds.Left + i.Item.Width \ 2, dock.Top + i.Strip.Top + i.Item.Bounds.Top + i.Item.Height \ 2)
+                Assert.Same(dock, screen.GetChildAtPoint(at))
+            Next
+            Assert.Equal({"Do You Want To Exit"}, OtherMastersTests.Doing(Sub() items.Single(Function(i) i.Item.Text.Replace("&", "") = "Exit").Item.PerformClick()))
+            Assert.True(screen.IsDisposed)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the state master adds, finds and deletes a state through the service's host.</summary>
     <Fact>
     Public Sub BranchLoginSavesFindsAndDeletesThroughTheService()
