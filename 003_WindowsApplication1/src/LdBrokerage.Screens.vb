@@ -682,8 +682,9 @@ Partial Public Class frmDisplayTurnover
         Return LdBrokerageMembers.GetData(pcSql, pcConnection)
     End Function
 
+    ''' <summary>The rows as a view; none (Nothing) when the query failed, which the program has shown.</summary>
     Private Function RetrieveDataSet(pcSql As String, pcConnection As String) As DataView
-        Return LdBrokerageMembers.GetData(pcSql, pcConnection).DefaultView
+        Return LdBrokerageMembers.GetData(pcSql, pcConnection)?.DefaultView
     End Function
 
     Private Sub ParentExceptionFunction(ex As Exception, frm As Object)

@@ -241,6 +241,32 @@ Public Class LdBrokerageTests
                             End Sub).Select(Function(m) m.Trim()).ToList()
     End Function
 
+    ''' <summary>Issue 70 item 4: the turnover brokerage opens with the errors of its two hidden queries only; its slab grid,
+    ''' whose query failed, stays empty.</summary>
+    <Fact>
+    Public Sub TurnoverBrokerageOpensWithAnEmptySlabGrid()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        ' What escapes the screen's load goes to the application's handler, which shows it ("Object reference not set").
+        Dim escaped As New List(Of String)
+        Dim handler As Threading.ThreadExceptionEventHandler = Sub(s, e) escaped.Add(e.Exception.Message)
+        AddHandler Application.ThreadException, handler
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     screen = OpenFromMenu(menu, "mnuTurnoverBrok")
+                                 End Sub)
+        RemoveHandler Application.ThreadException, handler
+        Try
+            Assert.Empty(escaped)
+            Assert.Equal(2, shown.Count)
+            Assert.All(shown, Sub(m) Assert.Contains("syntax error at or near", m))
+            Assert.Equal(0, Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwTurnbrokslab").RowCount)
+        Finally
+            Close(screen, menu)
+        End Try
+    End Sub
+
     ''' <summary>Issue 64 item 1: the code check reads the codes the normal brokerage keeps, so a saved code is not saved over.</summary>
     <Fact>
     Public Sub NormalBrokerageRefusesACodeSavedBefore()
