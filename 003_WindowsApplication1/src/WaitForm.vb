@@ -15,6 +15,9 @@ Public Class WaitForm
         ShowInTaskbar = False
         StartPosition = FormStartPosition.CenterScreen
         Size = New Size(260, 80)
+        ' Takes no input, so it takes no focus from the screen's box: Mono focused a form it shows, and after it closed
+        ' no control held the focus (keys, Escape too, went nowhere until a click).
+        Enabled = False
         Controls.Add(lblCaption)
     End Sub
 

@@ -155,6 +155,44 @@ Partial Public Class LdGeneralMastersTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Beneficiary Master refuses a code the firm has; the box the user typed in keeps the focus (the save's wait window
+    ''' takes none), so Escape there asks to refresh and brings the screen back to browse mode.
+    ''' </summary>
+    <Fact>
+    Public Sub BeneficiaryMasterLeavesARefusedAddWithEscape()
+        Dim menu = LoggedInMenu()
+        Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldBenefiaryMaster", Any).GetValue(menu)
+        Try
+            Dim screen = Opened(menu, item, "FrmLdBeneficiaryMaster")
+            Click(screen, "Add", "OK")
+            Field(screen, "CmbFirmName").EditValue = "1"
+            Field(screen, "cTxtBeneficiaryId").Text = "12010900"
+            Field(screen, "cTxtBenCode").Text = "00099001"
+            Field(screen, "CmbSegmentSelection").Text = "REGULAR"
+            Field(screen, "LeProductCategory").EditValue = 1D
+            Field(screen, "LeMarginExchange").EditValue = "NSE"
+            Dim description As Control = Field(screen, "cTxtAccDescription").MaskBox
+            Replying("OK", Sub() OtherMastersTests.ClickIn(description))
+            description.Text = "POOL ONLY"
+            ' Refused twice: the second save's wait window is a new one, which Mono focused as it showed it.
+            For Each time In {1, 2}
+                Assert.Contains("ZENSATRO -Beneficiary Master: Beneficiary Code 00099001 already exists.", Click(screen, "Save", "Yes"))
+            Next
+            ' The user's keys go to the window that Mono's window system focuses.
+            Dim focused = Control.FromHandle(GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("GetFocus", Any).Invoke(Nothing, Nothing))
+            Assert.Same(description, focused)
+            Dim escape = Message.Create(description.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero)
+            Assert.Equal({"ZENSATRO -Beneficiary Master: Do You want to Refresh ."}, Replying("Yes", Sub() GetType(Control).GetMethod("WndProc", Any).Invoke(description, {escape})))
+            Assert.True(OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Exit").Enabled, "still in add mode")
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            item.Enabled = True
+        End Try
+    End Sub
+
     <Fact>
     Public Sub MVMMarginMasterListsTheActiveFirms()
         Dim menu = LoggedInMenu()
