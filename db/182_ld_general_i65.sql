@@ -161,7 +161,9 @@ CREATE TABLE zensatro.ldnarrationmaster (
 GRANT ALL ON zensatro.ldnarrationmaster TO dba;
 
 -- Relationship master (frmLDRelationshipMaster, another program's screen): the table its navigator's count query
--- names (LD_RELATIONSHIP_MASTER), under the columns its filters name; its other queries, the navigator's column and its
--- save's procedure are that program's names that no file gives (README).
-CREATE TABLE zensatro.ld_relationship_master (firm_no varchar(10), relationid varchar(10), relation_code varchar(10));
+-- names (LD_RELATIONSHIP_MASTER), under the columns its filters name, with the ROWID its list of all records, Browse
+-- and Find select; its other queries, the navigator's column and its save's procedure are that program's names that
+-- no file gives (README).
+CREATE TABLE zensatro.ld_relationship_master (firm_no varchar(10), relationid varchar(10), relation_code varchar(10),
+    rowid serial);
 GRANT ALL ON zensatro.ld_relationship_master TO dba;

@@ -44,6 +44,27 @@ Public Class BranchTerminalTests
         Assert.Equal(screen, opened.GetType().Name)
     End Sub
 
+    ''' <summary>Issue 70 item 6: the relationship master's list of all records selects the ROWID of db/182's table.</summary>
+    <Fact>
+    Public Sub RelationshipMasterListsItsRecordsByRowid()
+        LogIn("mnuldrelation")
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim opened As Form = Nothing
+        Dim shown = AnsweringYes(Sub()
+                                     menu.Show()
+                                     opened = OpenFromMenu(menu, "mnuldrelation")
+                                 End Sub)
+        Try
+            Assert.DoesNotContain(shown, Function(m) m.Contains("rowid"))
+            Assert.IsType(Of DataTable)(CType(opened.Controls.Find("grConAllData", True).Single(), DevExpress.XtraGrid.GridControl).DataSource)
+        Finally
+            LoginTests.Answering(Sub()
+                                     opened.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
+    End Sub
+
     ''' <summary>Runs the action, answering Yes to the questions the screen asks and OK to its messages; gives their captions.</summary>
     Private Shared Function AnsweringYes(action As Action) As List(Of String)
         Dim shown As New List(Of String)
