@@ -127,14 +127,8 @@ Partial Public Class LdGeneralMastersTests
             Dim screen = Opened(menu, item, "FrmLdBeneficiaryMaster", shown)
             Assert.Empty(shown)
             Assert.Equal(3, Rows(Field(screen, "grConBeneficiaryDetails")).Rows.Count)
-            Click(screen, "Add", "OK")
-            Field(screen, "CmbFirmName").EditValue = "1"
-            Field(screen, "cTxtBeneficiaryId").Text = "12099906"
-            Field(screen, "cTxtBenCode").Text = "00099006"
+            AddAccount(screen, "12099906", "00099006")
             Field(screen, "cTxtAccDescription").Text = "POOL ONLY"
-            Field(screen, "CmbSegmentSelection").Text = "REGULAR"
-            Field(screen, "LeProductCategory").EditValue = 1D
-            Field(screen, "LeMarginExchange").EditValue = "NSE"
             Assert.Contains("ZENSATRO -Beneficiary Master: Saved Successfully.", Click(screen, "Save", "Yes"))
             Assert.True(OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Exit").Enabled, "still in add mode")
             Dim accounts As DevExpress.XtraGrid.Views.Grid.GridView = Field(screen, "grVwBenefiaryAcc")
@@ -165,13 +159,7 @@ Partial Public Class LdGeneralMastersTests
         Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuldBenefiaryMaster", Any).GetValue(menu)
         Try
             Dim screen = Opened(menu, item, "FrmLdBeneficiaryMaster")
-            Click(screen, "Add", "OK")
-            Field(screen, "CmbFirmName").EditValue = "1"
-            Field(screen, "cTxtBeneficiaryId").Text = "12010900"
-            Field(screen, "cTxtBenCode").Text = "00099001"
-            Field(screen, "CmbSegmentSelection").Text = "REGULAR"
-            Field(screen, "LeProductCategory").EditValue = 1D
-            Field(screen, "LeMarginExchange").EditValue = "NSE"
+            AddAccount(screen, "12010900", "00099001")
             Dim description As Control = Field(screen, "cTxtAccDescription").MaskBox
             Replying("OK", Sub() OtherMastersTests.ClickIn(description))
             description.Text = "POOL ONLY"
@@ -191,6 +179,17 @@ Partial Public Class LdGeneralMastersTests
             Next
             item.Enabled = True
         End Try
+    End Sub
+
+    ''' <summary>Beneficiary Master's Add for firm 1: the id and code given, segment REGULAR, product 1 (EQUITY), NSE.</summary>
+    Private Shared Sub AddAccount(screen As Form, id As String, code As String)
+        Click(screen, "Add", "OK")
+        Field(screen, "CmbFirmName").EditValue = "1"
+        Field(screen, "cTxtBeneficiaryId").Text = id
+        Field(screen, "cTxtBenCode").Text = code
+        Field(screen, "CmbSegmentSelection").Text = "REGULAR"
+        Field(screen, "LeProductCategory").EditValue = 1D
+        Field(screen, "LeMarginExchange").EditValue = "NSE"
     End Sub
 
     <Fact>
