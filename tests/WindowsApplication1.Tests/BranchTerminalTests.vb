@@ -414,8 +414,8 @@ Public Class BranchTerminalTests
                          Dim strip = tabs.Controls.OfType(Of TabControl)().Single()
                          Dim header = strip.GetTabRect(1)
                          ' Two clicks on its header: the first leaves the firm box, whose check puts the focus on the market segment.
-                         For Each kind In {&H201, &H202, &H201, &H202}
-                             GetType(Control).GetMethod("WndProc", any).Invoke(strip, {Message.Create(strip.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr((header.X + 5) Or ((header.Y + 5) << 16)))})
+                         For Each time In {1, 2}
+                             OtherMastersTests.ClickIn(strip, header.X + 5, header.Y + 5)
                              Application.DoEvents()
                          Next
                          Dim box = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "cTxtAPDPermntPincode").MaskBox

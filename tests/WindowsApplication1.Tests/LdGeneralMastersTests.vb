@@ -781,9 +781,7 @@ Public Class LdGeneralMastersTests
             Dim list = CType(drop.Items.Cast(Of ToolStripControlHost).Single().Control, CheckedListBox)
             For i = 0 To list.Items.Count - 1
                 Dim at = list.GetItemRectangle(i)
-                For Each kind In {&H201, &H202}
-                    GetType(Control).GetMethod("WndProc", Any).Invoke(list, {Message.Create(list.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr(5 Or ((at.Top + 3) << 16)))})
-                Next
+                OtherMastersTests.ClickIn(list, 5, at.Top + 3)
                 Application.DoEvents()
             Next
             firms.ClosePopup()

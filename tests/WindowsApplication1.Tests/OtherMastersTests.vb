@@ -157,10 +157,10 @@ Public Class OtherMastersTests
         Return Doing(Sub() item.PerformClick(), answer, pick)
     End Function
 
-    ''' <summary>Clicks in a box as Mono hands a click on to it: its button pressed and let go.</summary>
-    Friend Shared Sub ClickIn(box As Control)
+    ''' <summary>Clicks in a box (at x, y of it) as Mono hands a click on to it: its button pressed and let go.</summary>
+    Friend Shared Sub ClickIn(box As Control, Optional x As Integer = 5, Optional y As Integer = 5)
         For Each kind In {&H201, &H202}
-            GetType(Control).GetMethod("WndProc", Any).Invoke(box, {Message.Create(box.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr(5 Or (5 << 16)))})
+            GetType(Control).GetMethod("WndProc", Any).Invoke(box, {Message.Create(box.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr(x Or (y << 16)))})
         Next
     End Sub
 

@@ -232,9 +232,7 @@ Public Class ReportsTests
         Dim drop = CType(GetType(DevExpress.XtraEditors.PopupBaseEdit).GetField("_drop", Hidden).GetValue(box), ToolStripDropDown)
         Dim list = CType(drop.Items.Cast(Of ToolStripControlHost).Single().Control, ListBox)
         Dim at = list.GetItemRectangle(list.FindStringExact(item))
-        For Each kind In {&H201, &H202}
-            GetType(Control).GetMethod("WndProc", Hidden).Invoke(list, {Message.Create(list.Handle, kind, New IntPtr(If(kind = &H201, 1, 0)), New IntPtr((at.X + 5) Or ((at.Y + at.Height \ 2) << 16)))})
-        Next
+        OtherMastersTests.ClickIn(list, at.X + 5, at.Y + at.Height \ 2)
         Application.DoEvents()
     End Sub
 
