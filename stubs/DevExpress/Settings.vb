@@ -240,6 +240,8 @@ Namespace DevExpress.XtraSplashScreen
                 Return
             End If
             _form.Close()
+            ' Mono's Close leaves a form that takes no input (this program's WaitForm) on the screen; Dispose takes it away.
+            If Not _form.IsDisposed Then _form.Dispose()
             _form = Nothing
         End Sub
 

@@ -339,6 +339,8 @@ Public Class ReportsTests
             ' The own code list left with none ticked: every client is compared.
             CType(Member(screen, "chkcboOwnCode"), DevExpress.XtraEditors.CheckedComboBoxEdit).EditValue = ""
             Assert.Empty(LoginTests.Answering(Sub() CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            ' The wait window that Refresh showed is gone once it is done.
+            Assert.DoesNotContain(Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)(), Function(f) f.Visible)
             ' Other tests' transmitted clients may show too: C0002's own code shows on both sides, C0001's on neither.
             Dim rows = CType(second.DataSource, DataTable).Rows.Cast(Of DataRow)().ToList()
             Assert.Equal({"9800000002", "9800000022"}, rows.Where(Function(r) CStr(r("OwnCode")) = "OWN0002").Select(Function(r) CStr(r("MobileNo"))).OrderBy(Function(m) m))
