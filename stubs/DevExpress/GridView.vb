@@ -1634,6 +1634,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Protected Overrides Sub OnContentClick(e As DataGridViewCellEventArgs)
             Dim grid = DataGridView
             If grid Is Nothing OrElse [ReadOnly] Then Return
+            ' The clicked cell is ticked even where the screen's handler of the click's focus moved the focus on (a row it adds).
+            If grid.CurrentCellAddress <> New Point(ColumnIndex, RowIndex) Then grid.CurrentCell = Me
             If Not IsInEditMode AndAlso Not grid.BeginEdit(False) Then Return
             Dim before = Ticked(EditingCellFormattedValue)
             MyBase.OnContentClick(e)

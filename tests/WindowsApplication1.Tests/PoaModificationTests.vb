@@ -128,6 +128,8 @@ Public Class PoaModificationTests
                 Dim poa = Grid(screen, "grvwcdslmasterpoa")
                 Dim row = Array.IndexOf(Cells(poa, "CMASTERPOAID"), "2201000000000002")
                 ' The user clicks the row's DEL box (the query's 0 or 1 under its editor's ValueChecked True): it shows its tick.
+                ' The user is on the row's upload status, where adding a row leaves them, and the click's move to DEL adds a row.
+                OtherMastersTests.Tick(poa, row, "CCDSLSTATUS")
                 OtherMastersTests.Tick(poa, row, "DEL")
                 Assert.Equal("D", CStr(poa.GetRowCellValue(row, "CPOASTATUS")))
                 Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, OtherMastersTests.Click(screen, "Save"))
