@@ -85,11 +85,11 @@ Partial Public Class FrmClientMaster_New
             .Add("icexchbase¥I¥C¥" & GridRows(loUsrLDDetails.grConldexchbase))
             .Add("iccommodities¥I¥C¥" & GridRows(loUsrLDDetails.grconldcommoditydet))
         End With
-        ' The answer starts with its status, 99 when the client is kept, then its message.
+        ' The answer starts with its status, 99 when the client is kept, then its message, shown once its tabs' fields are kept too.
         Dim lcResult As String = CStr(LD_ExecProcedure("ZENSATRO.sp_saveclientmaster", loFields, gcUserId, gcUserPass, gcDataString(0), 1))
+        If lcResult.StartsWith("99") Then SaveTabFields()
         XtraMessageBox.Show(lcResult.Substring(2), Me.Text, MessageBoxButtons.OK)
         If lcResult.StartsWith("99") Then
-            SaveTabFields()
             mstrOpenMode = ""
             ctxtClientCode.Enabled = False
             leAcType.Enabled = False

@@ -81,6 +81,41 @@ Partial Public Class ClientMasterTests
         End Try
     End Sub
 
+    ''' <summary>A General Info field typed into a found client (Ctrl+E) is kept by the time Save (Ctrl+S) tells the
+    ''' client is saved, as its main fields are, and finding it again shows it.</summary>
+    <Fact>
+    Public Sub ChangedGeneralInfoFieldIsKeptAsSaveSaysSo()
+        LogIn()
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu(menu, "MastInfo", shown)
+        Dim reading As New Timer With {.Interval = 100}
+        Try
+            Assert.Equal({"Client T22CTY Saved Successfully"}, EnterNewClient(screen, "T22CTY"))
+            Press(screen, Keys.Control Or Keys.E, "T22CTY")
+            Dim city = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "loUsrGenInfo", "ctxtGencorrecity")
+            OtherMastersTests.ClickIn(city.MaskBox)
+            OtherMastersTests.TypeAndTab(city.MaskBox, "PUNECITY")
+            ' The city kept as the message shows, read before it is answered (the user reads it with psql then).
+            Dim kept As String = Nothing
+            AddHandler reading.Tick, Sub()
+                                         If kept IsNot Nothing OrElse Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal) Then Return
+                                         kept = OtherMastersTests.Rows("select max(cvalue) from tblclmasttabfields where cclientcode = :a and cfield = :b", "T22CTY", "ctxtGencorrecity").Rows(0)(0).ToString()
+                                     End Sub
+            reading.Start()
+            Assert.Equal({"Client T22CTY Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            Assert.Equal("PUNECITY", kept)
+            Press(screen, Keys.Control Or Keys.E, "T22CTY")
+            Assert.Equal("PUNECITY", city.Text)
+        Finally
+            reading.Stop()
+            Close(screen, menu)
+            DeleteTestClients()
+            Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
+                Invoke(Nothing, {"delete from tblclmasttabfields where cclientcode like 'T22%'"})
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login (through the service's host) a client saved with a field and a grid row on other tabs
     ''' is found again through the browse list (Ctrl+E): its record and its tabs' fields and rows come as the rows of
     ''' the service's cursor call (ExecuteProcedureTemp).</summary>
