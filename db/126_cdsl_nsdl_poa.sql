@@ -253,7 +253,7 @@ ALTER TABLE dpcdsl.tblcmmaster ADD COLUMN IF NOT EXISTS nexchangeid numeric, ADD
 -- The clearing members a master POA maps are those named like the firm's company (its first six letters).
 ALTER TABLE dpcdsl.tblcompanymaster ADD COLUMN IF NOT EXISTS ccompanyname varchar(100);
 INSERT INTO dpcdsl.tblcustomerstatuslookup VALUES (1, 'Individual'), (2, 'Corporate');
-INSERT INTO dpcdsl.tblcustomersubstatuslookup VALUES (1, 1, 'Individual Resident'), (2, 1, 'Corporate Domestic');
+INSERT INTO dpcdsl.tblcustomersubstatuslookup VALUES (1, 1, 'Individual-Resident'), (2, 1, 'Corporate Domestic');
 INSERT INTO dpcdsl.tblstatementfrequencylookup VALUES (1, 'Monthly'), (2, 'Quarterly');
 INSERT INTO dpcdsl.tblgeneralcategory VALUES (4, 'MR'), (4, 'MS');
 INSERT INTO dpcdsl.tblstateslookup VALUES ('MAHARASHTRA'), ('KARNATAKA');

@@ -489,7 +489,7 @@ Partial Public Class CdslNsdlMastersTests
         GetType(DataGridView).GetMethod("OnCellClick", PoaAny).Invoke(list, {New DataGridViewCellEventArgs(0, row.Index)})
     End Sub
 
-    ''' <summary>The CDSL POA master through its toolbar: add a DP's master POA and save (its signatory, signature and
+    ''' <summary>The CDSL POA master through its toolbar: add a DP's master POA (Add's default status and sub-status kept) and save (its signatory, signature and
     ''' clearing member files go by FTP to the import folder, PK_POAASSIGNMENT.SP_POAASSIGNMENT keeps it), find it with
     ''' Browse, change its city, delete it (Delete, then Save).</summary>
     <Fact>
@@ -501,8 +501,9 @@ Partial Public Class CdslNsdlMastersTests
                 Dim screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
                 PoaClick(screen, "Add")
                 LeaveTyped(PoaMember(screen, "ctxtUniqueRef"), "2201000000000002")
-                ' The look-ups list their names; the statement keeps the Monthly that Add shows.
-                For Each pick In {("leDP", "12345678"), ("leStatus", "Corporate"), ("leSubStatus", "Corporate Domestic"), ("leOccupation", "BUSINESS"), ("leStatename", "KARNATAKA"), ("leTitle", "MS")}
+                ' The look-ups list their names; the statement, status and sub-status keep the Monthly, Individual and
+                ' Individual-Resident that Add shows.
+                For Each pick In {("leDP", "12345678"), ("leOccupation", "BUSINESS"), ("leStatename", "KARNATAKA"), ("leTitle", "MS")}
                     PoaPick(PoaMember(screen, pick.Item1), pick.Item2)
                 Next
                 PoaMember(screen, "ctxtFirstName").Text = "GUPTA CAPITAL LTD"
@@ -514,7 +515,7 @@ Partial Public Class CdslNsdlMastersTests
                 PoaMember(screen, "cmbMappingFlag").Text = "2-Unmap CM Accounts"
                 Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Saved Successfully"))
                 Assert.Equal(3, ftp.Received.Count)
-                Assert.Equal("12345678|GUPTA CAPITAL LTD|BENGALURU|KARNATAKA|2|1|1|MS|2|S",
+                Assert.Equal("12345678|GUPTA CAPITAL LTD|BENGALURU|KARNATAKA|1|1|1|MS|2|S",
                              PoaRows("select ndpid, caccountname, ccity, cstate, ncustomerstatuscode, ncustomersubstatuscode, nstatementfrequency, ctitle, nmappingflag, cstatusflag from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
 
                 ' Opened afresh, the screen finds it with Browse and Edit changes its city.

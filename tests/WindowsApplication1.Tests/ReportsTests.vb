@@ -309,7 +309,7 @@ Public Class ReportsTests
             Dim cdsl = row(2901)
             Assert.Equal("Trading + DP", grid.GetRowCellValue(cdsl, "Trading / Standalone DP"))
             Assert.Equal("Individual", grid.GetRowCellValue(cdsl, "Ben Type"))
-            Assert.Equal("Individual Resident", grid.GetRowCellValue(cdsl, "Ben Sub Type"))
+            Assert.Equal("Individual-Resident", grid.GetRowCellValue(cdsl, "Ben Sub Type"))
             Assert.Equal("RAHUL K JOSHI", grid.GetRowCellValue(cdsl, "Second holder Name"))
             Assert.Equal("AXIS BANK", grid.GetRowCellValue(cdsl, "Charge Bank Name"))
             Assert.Equal("HDFC BANK", grid.GetRowCellValue(cdsl, "Default Bank Name"))
