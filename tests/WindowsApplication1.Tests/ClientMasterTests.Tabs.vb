@@ -76,8 +76,6 @@ Partial Public Class ClientMasterTests
             legal(16) = ""
             Setting("gstrtranstype").SetValue(Nothing, "")
             DeleteTestClients()
-            Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
-                Invoke(Nothing, {"delete from tblclmasttabfields where cclientcode like 'T22%'"})
         End Try
     End Sub
 
@@ -111,8 +109,6 @@ Partial Public Class ClientMasterTests
             reading.Stop()
             Close(screen, menu)
             DeleteTestClients()
-            Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
-                Invoke(Nothing, {"delete from tblclmasttabfields where cclientcode like 'T22%'"})
         End Try
     End Sub
 
@@ -681,8 +677,6 @@ Partial Public Class ClientMasterTests
         Finally
             Close(screen, menu)
             DeleteTestClients()
-            Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
-                Invoke(Nothing, {"delete from tblclmasttabfields where cclientcode like 'T22%'"})
         End Try
     End Sub
 End Class

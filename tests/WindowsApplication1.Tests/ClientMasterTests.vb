@@ -196,6 +196,7 @@ Public Class ClientMasterTests
         For Each table In {"tblauditclmast", "tblccmkracldetails", "tblcldetails", "tblldcldetails", "tblcdslcldetails", "tblnsdlcldetails", "tblldclbankdetails", "tblldcldpdetails", "tblclmast"}
             execute.Invoke(Nothing, {"delete from " & table & " where ncommonclientnumber in (select ncommonclientnumber from tblclmast where cclientcode like 'T22%')"})
         Next
+        execute.Invoke(Nothing, {"delete from tblclmasttabfields where cclientcode like 'T22%'"})
     End Sub
 
     ''' <summary>A new client entered on every tab is saved (Ctrl+N, Ctrl+S), and found again through the client
