@@ -253,7 +253,7 @@ ALTER TABLE dpcdsl.tblcmmaster ADD COLUMN IF NOT EXISTS nexchangeid numeric, ADD
 -- The clearing members a master POA maps are those named like the firm's company (its first six letters).
 ALTER TABLE dpcdsl.tblcompanymaster ADD COLUMN IF NOT EXISTS ccompanyname varchar(100);
 INSERT INTO dpcdsl.tblcustomerstatuslookup VALUES (1, 'Individual'), (2, 'Corporate');
-INSERT INTO dpcdsl.tblcustomersubstatuslookup VALUES (1, 1, 'Individual-Resident'), (2, 1, 'Corporate Domestic');
+INSERT INTO dpcdsl.tblcustomersubstatuslookup VALUES (1, 1, 'Individual-Resident'), (2, 2, 'Corporate Domestic');
 INSERT INTO dpcdsl.tblstatementfrequencylookup VALUES (1, 'Monthly'), (2, 'Quarterly');
 INSERT INTO dpcdsl.tblgeneralcategory VALUES (4, 'MR'), (4, 'MS');
 INSERT INTO dpcdsl.tblstateslookup VALUES ('MAHARASHTRA'), ('KARNATAKA');
@@ -268,7 +268,7 @@ CREATE TABLE zensatro.tblcdslmasterpoa (
 INSERT INTO zensatro.tblcdslmasterpoa (ndpid, cmasterpoaid, cpoainternalrefid, ncustomerstatuscode, ncustomersubstatuscode, ncustomeroccupation,
     cconfirmationwaived, nstatementfrequency, cpannumber, nnumberofsigns, caccountname, caddress1, cstate, ccity, ccountry, cpin,
     cmasterpoatype, nmappingflag, cstatusflag)
-  VALUES (12345678, '2201000000000001', 'REF2601', 2, 1, 1, 'N', 1, 'AAACS1234F', 1, 'SHARMA FINANCE LTD', '1 Fort Road',
+  VALUES (12345678, '2201000000000001', 'REF2601', 2, 2, 1, 'N', 1, 'AAACS1234F', 1, 'SHARMA FINANCE LTD', '1 Fort Road',
     'MAHARASHTRA', 'MUMBAI', 'INDIA', '400001', 'R', 2, 'S');
 CREATE TABLE zensatro.tblcdslpoaasnames (ndpid numeric, nasnumber numeric, casname varchar(100));
 CREATE TABLE zensatro.tblcdslpoamultiplesigns (ndpid numeric, cpoainternalrefid varchar(20), cmasterpoaid varchar(20), nsignaturenumber numeric, cstatusflag varchar(1), pscannedimage bytea, csignscanned varchar(1));

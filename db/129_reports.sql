@@ -806,7 +806,6 @@ CREATE OR REPLACE FUNCTION zensatro.to_char(value timestamp, format text, nls te
   SELECT to_char(value, format)
 $$;
 INSERT INTO dpcdsl.tbldpstatuslookup (cdpstatus, cdpstatusdescription) VALUES ('01', 'Active'), ('02', 'Suspended');
-INSERT INTO dpcdsl.tblcustomerstatuslookup (ncustomerstatuscode, ccustomerstatus) VALUES (1, 'Individual');
 INSERT INTO zensatro.tblclacccategory (ccategorycode, ccategorydesc, nrisklevel, nindreviewperiod, nnonindreviewperiod) VALUES
 ('MED', 'Medium risk', 2, 18, 9);
 -- A CDSL client (Trading + DP) with its second holder, dividend, charge, default and one more trading bank, KRA UID,

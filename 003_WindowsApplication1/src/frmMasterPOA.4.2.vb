@@ -29,7 +29,7 @@ Partial Public Class frmMasterPOA
                 ' With no records, nothing is displayed and the navigator is not enabled here.
                 If moDataTable.Rows.Count > 0 Then
                     DNFillDisplay.Enabled = True
-                    Call DisplayRecords(moDataTable.Rows(0).Item(1).ToString)
+                    Call DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
                 End If
             End If
         Catch oExcep As Exception
@@ -214,8 +214,8 @@ Partial Public Class frmMasterPOA
                 Next
                 FillDNFillDisplay()
                 If moDataTable.Rows.Count > 0 Then
-                    Call DisplayRecords(moDataTable.Rows(0).Item(1).ToString)
-                    Call FillGrid(moDataTable.Rows(0).Item(0), moDataTable.Rows(0).Item(0).ToString)
+                    Call DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
+                    Call FillGrid(moDataTable.Rows(0).Item(1), moDataTable.Rows(0).Item(0).ToString)
                 End If
                 DNFillDisplay.Enabled = True
             End If

@@ -279,9 +279,9 @@ Partial Public Class frmMasterPOA
                         FillDNFillDisplay()
                         If moDataTable.Rows.Count > 0 Then
                             DNFillDisplay.Enabled = True
-                            ' The second column of the first row is the key handed to
+                            ' The first column (POA ID) of the first row is the key handed to
                             ' DisplayRecords.
-                            DisplayRecords(moDataTable.Rows(0).Item(1).ToString)
+                            DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
                         End If
                     End If
                 End If

@@ -491,7 +491,8 @@ Partial Public Class CdslNsdlMastersTests
 
     ''' <summary>The CDSL POA master through its toolbar: add a DP's master POA (Add's default status and sub-status kept) and save (its signatory, signature and
     ''' clearing member files go by FTP to the import folder, PK_POAASSIGNMENT.SP_POAASSIGNMENT keeps it), find it with
-    ''' Browse, change its city, delete it (Delete, then Save).</summary>
+    ''' Browse, change its city and status (the sub-status picked is the one shown), Escape an Edit (the first master POA is
+    ''' shown again), delete it (Delete, then Save).</summary>
     <Fact>
     Public Sub CdslPoaMasterAddsFindsChangesAndDeletesAMasterPoa()
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
@@ -518,15 +519,25 @@ Partial Public Class CdslNsdlMastersTests
                 Assert.Equal("12345678|GUPTA CAPITAL LTD|BENGALURU|KARNATAKA|1|1|1|MS|2|S",
                              PoaRows("select ndpid, caccountname, ccity, cstate, ncustomerstatuscode, ncustomersubstatuscode, nstatementfrequency, ctitle, nmappingflag, cstatusflag from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
 
-                ' Opened afresh, the screen finds it with Browse and Edit changes its city.
+                ' Opened afresh, the screen finds it with Browse and Edit changes its city and status.
                 PoaLeave(menu, "cdslpoa")
                 screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
                 Assert.Contains(PoaClick(screen, "Browse", "2201000000000002"), Function(m) m.EndsWith(": 2201000000000002"))
                 Assert.Equal("GUPTA CAPITAL LTD", PoaMember(screen, "ctxtFirstName").Text)
                 PoaClick(screen, "Edit")
                 PoaMember(screen, "ctxtCity").Text = "MYSURU"
+                PoaPick(PoaMember(screen, "leStatus"), "Corporate")
+                PoaPick(PoaMember(screen, "leSubStatus"), "Corporate Domestic")
+                Assert.Equal("Corporate Domestic", PoaMember(screen, "leSubStatus").Text)
                 Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Updated Successfully"))
-                Assert.Equal("MYSURU|2", CStr(PoaRows("select ccity || '|' || ncustomeroccupation from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows(0)(0)))
+                Assert.Equal("MYSURU|2|2|2", CStr(PoaRows("select ccity || '|' || ncustomeroccupation || '|' || ncustomerstatuscode || '|' || ncustomersubstatuscode from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows(0)(0)))
+
+                ' Escape in an Edit, Yes: the first master POA is shown again.
+                PoaClick(screen, "Edit")
+                PoaReplying("Yes", Sub() GetType(Control).GetMethod("OnKeyDown", PoaAny).Invoke(screen, {New KeyEventArgs(Keys.Escape)}))
+                Assert.Equal("SHARMA FINANCE LTD|Corporate|Corporate Domestic", String.Join("|", From n In {"ctxtFirstName", "leStatus", "leSubStatus"} Select CStr(PoaMember(screen, n).Text)))
+                PoaClick(screen, "Browse", "2201000000000002")
+                Assert.Equal("GUPTA CAPITAL LTD|Corporate Domestic", PoaMember(screen, "ctxtFirstName").Text & "|" & PoaMember(screen, "leSubStatus").Text)
 
                 PoaClick(screen, "Delete")
                 Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Deleted Successfully"))
