@@ -87,26 +87,23 @@ Partial Public Class ClientMasterTests
         Dim menu As New WindowsApplication1.frmMenu()
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu(menu, "MastInfo", shown)
-        Dim reading As New Timer With {.Interval = 100}
         Try
             Assert.Equal({"Client T22CTY Saved Successfully"}, EnterNewClient(screen, "T22CTY"))
             Press(screen, Keys.Control Or Keys.E, "T22CTY")
             Dim city = Field(Of DevExpress.XtraEditors.TextEdit)(screen, "loUsrGenInfo", "ctxtGencorrecity")
             OtherMastersTests.ClickIn(city.MaskBox)
             OtherMastersTests.TypeAndTab(city.MaskBox, "PUNECITY")
-            ' The city kept as the message shows, read before it is answered (the user reads it with psql then).
+            ' The city kept as the message shows, read in the tick that answers it, before it is answered (the user reads
+            ' it with psql then).
             Dim kept As String = Nothing
-            AddHandler reading.Tick, Sub()
-                                         If kept IsNot Nothing OrElse Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal) Then Return
-                                         kept = OtherMastersTests.Rows("select max(cvalue) from tblclmasttabfields where cclientcode = :a and cfield = :b", "T22CTY", "ctxtGencorrecity").Rows(0)(0).ToString()
-                                     End Sub
-            reading.Start()
-            Assert.Equal({"Client T22CTY Saved Successfully"}, Press(screen, Keys.Control Or Keys.S))
+            Assert.Equal({"Client T22CTY Saved Successfully"}, Press(screen, Keys.Control Or Keys.S, first:=Function(f)
+                                                                                                               kept = OtherMastersTests.Rows("select max(cvalue) from tblclmasttabfields where cclientcode = :a and cfield = :b", "T22CTY", "ctxtGencorrecity").Rows(0)(0).ToString()
+                                                                                                               Return False
+                                                                                                           End Function))
             Assert.Equal("PUNECITY", kept)
             Press(screen, Keys.Control Or Keys.E, "T22CTY")
             Assert.Equal("PUNECITY", city.Text)
         Finally
-            reading.Stop()
             Close(screen, menu)
             DeleteTestClients()
         End Try

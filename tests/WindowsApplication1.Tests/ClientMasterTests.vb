@@ -121,9 +121,9 @@ Public Class ClientMasterTests
 
     ''' <summary>Presses a key on the client master as the user does (its KeyDown, FrmClientMaster_New.89), answering
     ''' what it shows and picking this client code where the client browse list opens; gives the messages' texts.</summary>
-    Private Shared Function Press(screen As Form, key As Keys, Optional pick As String = Nothing) As List(Of String)
+    Private Shared Function Press(screen As Form, key As Keys, Optional pick As String = Nothing, Optional first As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Dim down = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        Return OtherMastersTests.Doing(Sub() down.Invoke(screen, {New KeyEventArgs(key)}), pick:=pick)
+        Return OtherMastersTests.Doing(Sub() down.Invoke(screen, {New KeyEventArgs(key)}), pick:=pick, first:=first)
     End Function
 
     ''' <summary>A field of one of the client master's tabs (loUsrGenInfo, loUsrLDDetails, ...).</summary>

@@ -63,27 +63,22 @@ Partial Public Class ClientModificationTests
     ''' text typed there filters the list and the first row found is picked; gives the messages shown.</summary>
     Private Shared Function AddressQuickSearch(screen As Form, code As String) As List(Of String)
         Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-        Dim picker As New Timer With {.Interval = 1}
-        AddHandler picker.Tick, Sub()
-                                    Dim search = Application.OpenForms.OfType(Of WindowsApplication1.frmQuickSearch)().FirstOrDefault()
-                                    If search Is Nothing OrElse Not search.Visible Then Return
-                                    picker.Stop()
-                                    Dim box = CType(search.GetType().GetProperty("ctxtSearch", flags).GetValue(search), Control)
-                                    Dim grid = CType(search.GetType().GetProperty("grdClients", flags).GetValue(search), DataGridView)
-                                    If Not box.ContainsFocus OrElse grid.Rows.Count < 2 Then
-                                        search.Close()
-                                        Return
-                                    End If
-                                    box.Text = code
-                                    grid.CurrentCell = grid.Rows(0).Cells(0)
-                                    search.GetType().GetMethod("PickClient", flags).Invoke(search, Nothing)
-                                End Sub
-        picker.Start()
-        Try
-            Return LoginTests.Answering(Sub() screen.GetType().GetMethod("OnKeyDown", flags).Invoke(screen, {New KeyEventArgs(Keys.F10)}))
-        Finally
-            picker.Stop()
-        End Try
+        ' The search is taken in the tick that would close it, so nothing closes it first.
+        Return LoginTests.Answering(Sub() screen.GetType().GetMethod("OnKeyDown", flags).Invoke(screen, {New KeyEventArgs(Keys.F10)}),
+                                    Function(f)
+                                        Dim search = TryCast(f, WindowsApplication1.frmQuickSearch)
+                                        If search Is Nothing Then Return False
+                                        Dim box = CType(search.GetType().GetProperty("ctxtSearch", flags).GetValue(search), Control)
+                                        Dim grid = CType(search.GetType().GetProperty("grdClients", flags).GetValue(search), DataGridView)
+                                        If Not box.ContainsFocus OrElse grid.Rows.Count < 2 Then
+                                            search.Close()
+                                            Return True
+                                        End If
+                                        box.Text = code
+                                        grid.CurrentCell = grid.Rows(0).Cells(0)
+                                        search.GetType().GetMethod("PickClient", flags).Invoke(search, Nothing)
+                                        Return True
+                                    End Function)
     End Function
 
     ''' <summary>ADDRMOD1 (entered through the client master's save, db/139) found with F10; Add frees its fields; Save

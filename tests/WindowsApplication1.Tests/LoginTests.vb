@@ -129,13 +129,14 @@ Public Class LoginTests
         End Sub
     End Class
 
-    ''' <summary>Closes the message boxes the program shows while the action runs and gives their captions.</summary>
-    Friend Shared Function Answering(action As Action) As List(Of String)
+    ''' <summary>Closes the message boxes the program shows while the action runs and gives their captions; a window that
+    ''' <paramref name="first"/> takes (gives True for), in the same tick, is left to it.</summary>
+    Friend Shared Function Answering(action As Action, Optional first As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal AndAlso Not StoppingThumbnails(f) Then shown.Add(f.Text) : f.Close()
+                                   If f.Modal AndAlso Not StoppingThumbnails(f) AndAlso Not (first IsNot Nothing AndAlso first(f)) Then shown.Add(f.Text) : f.Close()
                                Next
                            End Sub
         t.Start()

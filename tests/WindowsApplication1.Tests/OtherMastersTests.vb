@@ -68,14 +68,15 @@ Public Class OtherMastersTests
     ''' <summary>
     ''' Does one step as the user does and answers each window it opens: a message box with <paramref name="answer"/>
     ''' (its text is kept), the browse window by double-clicking the row whose first cell is <paramref name="pick"/>
-    ''' (the Find window once it has searched for it).
+    ''' (the Find window once it has searched for it). <paramref name="first"/> sees each window in the same tick, before it
+    ''' is answered, and takes it where it gives True.
     ''' </summary>
-    Friend Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing, Optional file As String = Nothing) As List(Of String)
+    Friend Shared Function Doing(action As Action, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing, Optional file As String = Nothing, Optional first As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
-                                   If LoginTests.StoppingThumbnails(f) Then Continue For
+                                   If LoginTests.StoppingThumbnails(f) OrElse (first IsNot Nothing AndAlso first(f)) Then Continue For
                                    Dim text = f.GetType().GetField("msgbox_text", Any)
                                    If text IsNot Nothing Then
                                        shown.Add(CStr(text.GetValue(f)))
