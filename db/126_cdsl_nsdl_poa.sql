@@ -337,10 +337,16 @@ BEGIN
   DELETE FROM zensatro.tblcdslpoaasnames WHERE ndpid = indpid;
   INSERT INTO zensatro.tblcdslpoaasnames SELECT indpid, nullif(trim(l[1]), '')::numeric, trim(l[2])
     FROM zensatro.read_import_file(icfiledirectory, icfilename) AS l WHERE trim(coalesce(l[2], '')) <> '';
-  DELETE FROM zensatro.tblcdslpoamultiplesigns WHERE ndpid = indpid AND cmasterpoaid = id;
+  -- A signature row changes the POA's signature of its number (a blank status keeps the stored one) or adds it;
+  -- rows of another master POA and the signatures no row names, with their pictures, stay.
+  UPDATE zensatro.tblcdslpoamultiplesigns s SET cstatusflag = coalesce(nullif(upper(left(trim(l[4]), 1)), ''), s.cstatusflag)
+    FROM zensatro.read_import_file(icfiledirectory, icfilenameforpoasing) AS l
+   WHERE s.ndpid = indpid AND s.cmasterpoaid = id AND trim(l[2]) = id AND s.nsignaturenumber = nullif(trim(l[3]), '')::numeric;
   INSERT INTO zensatro.tblcdslpoamultiplesigns (ndpid, cpoainternalrefid, cmasterpoaid, nsignaturenumber, cstatusflag, csignscanned)
     SELECT indpid, icpoainternalrefid, id, trim(l[3])::numeric, upper(left(trim(l[4]), 1)), icrescansigns
-      FROM zensatro.read_import_file(icfiledirectory, icfilenameforpoasing) AS l WHERE trim(coalesce(l[3], '')) <> '';
+      FROM zensatro.read_import_file(icfiledirectory, icfilenameforpoasing) AS l
+     WHERE trim(coalesce(l[3], '')) <> '' AND trim(l[2]) = id AND NOT EXISTS (SELECT 1 FROM zensatro.tblcdslpoamultiplesigns s
+       WHERE s.ndpid = indpid AND s.cmasterpoaid = id AND s.nsignaturenumber = trim(l[3])::numeric);
   DELETE FROM zensatro.tblcdslpoacm WHERE ndpid = indpid AND cmasterpoaid = id;
   INSERT INTO zensatro.tblcdslpoacm
     SELECT indpid, id, nullif(split_part(c, '|', 1), '')::numeric, nullif(split_part(c, '|', 2), '')::numeric, split_part(c, '|', 3), split_part(c, '|', 4)

@@ -345,6 +345,7 @@ Partial Public Class frmMasterPOA
             ' Single quotes are doubled so that a quote in the reference id does not end the SQL
             ' literal.
             lcQuery = lcQuery & " where nDpid = " & CLng(Val(LnDpPid)) & " and cMasterpoaid = '" & Replace(LcPOAInternalRefid, "'", "''") & "'"
+            moViewGrid = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcReturn)
             Me.grConNumofSignatures.DataSource = moViewGrid.DefaultView
             Me.grVWNumofSignatures.OptionsBehavior.Editable = True
         Catch exp As Exception

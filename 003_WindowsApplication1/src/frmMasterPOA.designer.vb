@@ -1365,8 +1365,8 @@ Partial Class frmMasterPOA
         Me.CPOAINTERNALREFID.AppearanceHeader.Options.UseFont = True
         Me.CPOAINTERNALREFID.AppearanceHeader.Options.UseTextOptions = True
         Me.CPOAINTERNALREFID.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.CPOAINTERNALREFID.Caption = ""
-        Me.CPOAINTERNALREFID.FieldName = ""
+        Me.CPOAINTERNALREFID.Caption = "Int.Ref"
+        Me.CPOAINTERNALREFID.FieldName = "CPOAINTERNALREFID"
         Me.CPOAINTERNALREFID.Name = ""
         Me.CPOAINTERNALREFID.OptionsFilter.AllowFilter = False
         Me.CPOAINTERNALREFID.Visible = True
@@ -1381,8 +1381,8 @@ Partial Class frmMasterPOA
         Me.CMASTERPOAID.AppearanceHeader.Options.UseFont = True
         Me.CMASTERPOAID.AppearanceHeader.Options.UseTextOptions = True
         Me.CMASTERPOAID.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.CMASTERPOAID.Caption = ""
-        Me.CMASTERPOAID.FieldName = ""
+        Me.CMASTERPOAID.Caption = "Master POA ID"
+        Me.CMASTERPOAID.FieldName = "CMASTERPOAID"
         Me.CMASTERPOAID.Name = ""
         Me.CMASTERPOAID.OptionsFilter.AllowFilter = False
         Me.CMASTERPOAID.Visible = True
@@ -1397,8 +1397,8 @@ Partial Class frmMasterPOA
         Me.NSIGNATURENUMBER.AppearanceHeader.Options.UseFont = True
         Me.NSIGNATURENUMBER.AppearanceHeader.Options.UseTextOptions = True
         Me.NSIGNATURENUMBER.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.NSIGNATURENUMBER.Caption = ""
-        Me.NSIGNATURENUMBER.FieldName = ""
+        Me.NSIGNATURENUMBER.Caption = "Sign Number"
+        Me.NSIGNATURENUMBER.FieldName = "NSIGNATURENUMBER"
         Me.NSIGNATURENUMBER.Name = ""
         Me.NSIGNATURENUMBER.Visible = True
         Me.NSIGNATURENUMBER.VisibleIndex = 2
@@ -1412,8 +1412,8 @@ Partial Class frmMasterPOA
         Me.CSTATUSFLAG.AppearanceHeader.Options.UseFont = True
         Me.CSTATUSFLAG.AppearanceHeader.Options.UseTextOptions = True
         Me.CSTATUSFLAG.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.CSTATUSFLAG.Caption = ""
-        Me.CSTATUSFLAG.FieldName = ""
+        Me.CSTATUSFLAG.Caption = "Status"
+        Me.CSTATUSFLAG.FieldName = "CSTATUSFLAG"
         Me.CSTATUSFLAG.Name = ""
         Me.CSTATUSFLAG.Visible = True
         Me.CSTATUSFLAG.VisibleIndex = 3
@@ -1427,8 +1427,8 @@ Partial Class frmMasterPOA
         Me.NSCAN.AppearanceHeader.Options.UseFont = True
         Me.NSCAN.AppearanceHeader.Options.UseTextOptions = True
         Me.NSCAN.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.NSCAN.Caption = ""
-        Me.NSCAN.FieldName = ""
+        Me.NSCAN.Caption = "Scan"
+        Me.NSCAN.FieldName = "NSCAN"
         Me.NSCAN.Name = ""
         Me.NSCAN.Visible = True
         Me.NSCAN.VisibleIndex = 4
@@ -1486,8 +1486,8 @@ Partial Class frmMasterPOA
         Me.NASNUMBER.AppearanceHeader.Options.UseFont = True
         Me.NASNUMBER.AppearanceHeader.Options.UseTextOptions = True
         Me.NASNUMBER.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.NASNUMBER.Caption = ""
-        Me.NASNUMBER.FieldName = ""
+        Me.NASNUMBER.Caption = "No."
+        Me.NASNUMBER.FieldName = "NASNUMBER"
         Me.NASNUMBER.Name = ""
         Me.NASNUMBER.OptionsFilter.AllowFilter = False
         Me.NASNUMBER.Visible = True
@@ -1502,8 +1502,8 @@ Partial Class frmMasterPOA
         Me.CASNAME.AppearanceHeader.Options.UseFont = True
         Me.CASNAME.AppearanceHeader.Options.UseTextOptions = True
         Me.CASNAME.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.CASNAME.Caption = ""
-        Me.CASNAME.FieldName = ""
+        Me.CASNAME.Caption = "Authorised Signatory"
+        Me.CASNAME.FieldName = "CASNAME"
         Me.CASNAME.Name = ""
         Me.CASNAME.OptionsFilter.AllowFilter = False
         Me.CASNAME.Visible = True

@@ -498,8 +498,15 @@ Partial Public Class CdslNsdlMastersTests
         Using ftp As New AdminUtilitiesTests.FtpReceiver()
             Dim menu = OtherMastersTests.LoggedInMenu()
             Try
+                ' An authorised signatory of REF2601's DP, as the depository's data gives it.
+                PoaRows("insert into tblcdslpoaasnames values (12345678, 1, 'A11 SIGNATORY')")
                 Dim shown As List(Of String) = Nothing
                 Dim screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
+                ' The second tab lists the DP's signatory and REF2601's stored signature (db/152) under their headers.
+                Assert.Equal({"No.=1|Authorised Signatory=A11 SIGNATORY", "Int.Ref=REF2601|Master POA ID=2201000000000001|Sign Number=1|Status=|Scan=1"},
+                             From n In {"grVwAuthSign", "grVWNumofSignatures"} Let v = CType(PoaMember(screen, n), DevExpress.XtraGrid.Views.Grid.GridView) From r In Enumerable.Range(0, v.RowCount)
+                             Select String.Join("|", From c In v.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)() Select c.Caption & "=" & Convert.ToString(v.GetRowCellValue(r, c))))
+                Dim kept = "select concat_ws('|', ccity, (select string_agg(casname, ',') from tblcdslpoaasnames), (select string_agg(concat_ws('|', cmasterpoaid, nsignaturenumber, cstatusflag, length(pscannedimage)), ',') from tblcdslpoamultiplesigns where cmasterpoaid like '220100000000000_')) from tblcdslmasterpoa where cmasterpoaid = '2201000000000001'"
                 PoaClick(screen, "Add")
                 LeaveTyped(PoaMember(screen, "ctxtUniqueRef"), "2201000000000002")
                 ' The look-ups list their names; the statement, status and sub-status keep the Monthly, Individual and
@@ -516,6 +523,8 @@ Partial Public Class CdslNsdlMastersTests
                 PoaMember(screen, "cmbMappingFlag").Text = "2-Unmap CM Accounts"
                 Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Saved Successfully"))
                 Assert.Equal(3, ftp.Received.Count)
+                ' The added POA takes none of REF2601's signatures, which stay with their picture.
+                Assert.Equal("MUMBAI|A11 SIGNATORY|2201000000000001|1|A|62", CStr(PoaRows(kept).Rows(0)(0)))
                 Assert.Equal("12345678|GUPTA CAPITAL LTD|BENGALURU|KARNATAKA|1|1|1|MS|2|S",
                              PoaRows("select ndpid, caccountname, ccity, cstate, ncustomerstatuscode, ncustomersubstatuscode, nstatementfrequency, ctitle, nmappingflag, cstatusflag from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
 
@@ -536,6 +545,13 @@ Partial Public Class CdslNsdlMastersTests
                 PoaClick(screen, "Edit")
                 PoaReplying("Yes", Sub() GetType(Control).GetMethod("OnKeyDown", PoaAny).Invoke(screen, {New KeyEventArgs(Keys.Escape)}))
                 Assert.Equal("SHARMA FINANCE LTD|Corporate|Corporate Domestic", String.Join("|", From n In {"ctxtFirstName", "leStatus", "leSubStatus"} Select CStr(PoaMember(screen, n).Text)))
+                ' REF2601 changed and saved twice keeps its signatory and its signature with its status and picture.
+                For Each city In {"PUNE", "MUMBAI"}
+                    PoaClick(screen, "Edit")
+                    PoaMember(screen, "ctxtCity").Text = city
+                    Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Updated Successfully"))
+                    Assert.Equal(city & "|A11 SIGNATORY|2201000000000001|1|A|62", CStr(PoaRows(kept).Rows(0)(0)))
+                Next
                 PoaClick(screen, "Browse", "2201000000000002")
                 Assert.Equal("GUPTA CAPITAL LTD|Corporate Domestic", PoaMember(screen, "ctxtFirstName").Text & "|" & PoaMember(screen, "leSubStatus").Text)
 
@@ -546,6 +562,8 @@ Partial Public Class CdslNsdlMastersTests
             Finally
                 PoaLeave(menu, "cdslpoa")
                 PoaRows("delete from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'")
+                PoaRows("delete from tblcdslpoaasnames where casname = 'A11 SIGNATORY'")
+                PoaRows("update tblcdslmasterpoa set ccity = 'MUMBAI' where cmasterpoaid = '2201000000000001'")
             End Try
         End Using
     End Sub
