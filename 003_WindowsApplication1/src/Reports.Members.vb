@@ -608,16 +608,10 @@ Public Module ReportMembers
         Return ValidateDate(p_oDate, p_cMsg)
     End Function
 
-    ''' <summary>Hands a report's rows to a spreadsheet: they are written as a comma-separated file named after the
-    ''' screen in the temporary folder, which a spreadsheet opens.</summary>
+    ''' <summary>The spreadsheet window (FrmSpreadSheet.ShowDocument) under the reports' name: the same arguments in the
+    ''' same order.</summary>
     Public Sub frmExcelsheet(ByVal p_oTable As DataTable, ByVal p_oOwner As Form, ByVal p_bShow As Boolean, ByVal p_o1 As Object, ByVal p_o2 As Object, ByVal p_b1 As Boolean, ByVal p_b2 As Boolean, ByVal p_b3 As Boolean)
-        Dim lcFile = IO.Path.Combine(IO.Path.GetTempPath(), p_oOwner.Text.Replace(" ", "") & ".csv")
-        Using loWriter As New IO.StreamWriter(lcFile, False)
-            loWriter.WriteLine(String.Join(",", p_oTable.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)))
-            For Each loRow As DataRow In p_oTable.Rows
-                loWriter.WriteLine(String.Join(",", loRow.ItemArray.Select(Function(v) Convert.ToString(v))))
-            Next
-        End Using
+        FrmSpreadSheet.ShowDocument(p_oTable, CType(p_oOwner, DevExpress.XtraEditors.XtraForm), p_bShow, CStr(p_o1), CStr(p_o2), p_b1, p_b2, p_b3)
     End Sub
 
     Public Sub ProcMsgErr(ByVal ex As Object, Optional ByVal frm As Object = Nothing)

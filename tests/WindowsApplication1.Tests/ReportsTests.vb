@@ -267,16 +267,10 @@ Public Class ReportsTests
             Assert.Equal(2, grid.RowCount)
             Assert.Equal("C0001", grid.GetRowCellValue(0, "CLIENTCODE"))
             Assert.Equal("ABCPD5678L", grid.GetRowCellValue(1, "PANNUMBER"))
-            ' Save writes the grid's rows for a spreadsheet (frmExcelsheet), named after the screen's caption in the
-            ' temporary folder, which other test runs on this machine share: the caption is made this run's own.
-            screen.Text &= Process.GetCurrentProcess().Id
-            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), screen.Text.Replace(" ", "") & ".csv")
-            IO.File.Delete(file)
-            Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Save", "BarManagerRptAll")))
-            Dim lines = IO.File.ReadAllLines(file)
-            Assert.Contains("CLIENTCODE", lines(0))
+            ' Save shows the grid's rows, under their headers, in the spreadsheet window (frmExcelsheet).
+            Dim lines = ShownRows(Sub() Toolbar(screen, "Save", "BarManagerRptAll"))
+            Assert.Contains(lines, Function(l) l.Contains("CLIENTCODE"))
             Assert.Contains(lines, Function(l) l.Contains("C0002") AndAlso l.Contains("VIKRAM DESAI"))
-            IO.File.Delete(file)
             Toolbar(screen, "Close", "BarManagerRptAll")
             Assert.True(screen.IsDisposed)
         End Using
