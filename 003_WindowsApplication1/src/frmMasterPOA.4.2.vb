@@ -191,7 +191,7 @@ Partial Public Class frmMasterPOA
                     Call XtraMessageBox.Show(lcPoacmfile.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                     FillDNFillDisplay()
                     Call DisplayRecords(ctxtUniqueRef.Text)
-                    FillGrid(Me.leDP.Text, ctxtUniqueRef.Text)
+                    FillGrid(Me.leDP.Text, ctxtMasterPOAID.Text)
                     ' After a successful save the form returns to read mode with Save disabled.
                     moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
                     moLdcommFunc.LD_EnableChange(Me, False)

@@ -545,12 +545,13 @@ Partial Public Class CdslNsdlMastersTests
                 PoaClick(screen, "Edit")
                 PoaReplying("Yes", Sub() GetType(Control).GetMethod("OnKeyDown", PoaAny).Invoke(screen, {New KeyEventArgs(Keys.Escape)}))
                 Assert.Equal("SHARMA FINANCE LTD|Corporate|Corporate Domestic", String.Join("|", From n In {"ctxtFirstName", "leStatus", "leSubStatus"} Select CStr(PoaMember(screen, n).Text)))
-                ' REF2601 changed and saved twice keeps its signatory and its signature with its status and picture.
+                ' REF2601 changed and saved twice keeps its signatory and its signature with its status and picture, listed again.
                 For Each city In {"PUNE", "MUMBAI"}
                     PoaClick(screen, "Edit")
                     PoaMember(screen, "ctxtCity").Text = city
                     Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Updated Successfully"))
                     Assert.Equal(city & "|A11 SIGNATORY|2201000000000001|1|A|62", CStr(PoaRows(kept).Rows(0)(0)))
+                    Assert.Equal(1, CType(PoaMember(screen, "grVWNumofSignatures"), DevExpress.XtraGrid.Views.Grid.GridView).RowCount)
                 Next
                 PoaClick(screen, "Browse", "2201000000000002")
                 Assert.Equal("GUPTA CAPITAL LTD|Corporate Domestic", PoaMember(screen, "ctxtFirstName").Text & "|" & PoaMember(screen, "leSubStatus").Text)
