@@ -40,7 +40,7 @@ INSERT INTO zensatro.tblcdslbopoaholder (ncommonclientnumber, nholder, cmasterpo
 -- A 2x1 picture (red, then green) as the master POA's scanned signature.
 INSERT INTO zensatro.tblcdslpoamultiplesigns (ndpid, cpoainternalrefid, cmasterpoaid, nsignaturenumber, cstatusflag,
     pscannedimage, csignscanned) VALUES
-(12345678, 'REF2601', '2201000000000001', 1, 'A',
+(12345678, 'REF2601', '2201000000000001', 1, 'S',
  decode('Qk0+AAAAAAAAADYAAAAoAAAAAgAAAAEAAAABABgAAAAAAAgAAAATCwAAEwsAAAAAAAAAAAAAAAD/AP8AAAA=', 'base64'), 'Y');
 
 -- A date as the screen sends it (dd/MM/yyyy, a time after it; the empty mask "  /  /    " is none).

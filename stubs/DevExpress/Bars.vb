@@ -285,7 +285,7 @@ Namespace DevExpress.XtraBars
 
         ''' <summary>Makes the strip item that shows this item in a menu or on a bar.</summary>
         Protected Friend Overridable Function CreateStripItem(inMenu As Boolean, link As BarItemLink) As ToolStripItem
-            Dim t As ToolStripItem = If(inMenu, New ToolStripMenuItem(), CType(New ToolStripButton(), ToolStripItem))
+            Dim t As ToolStripItem = If(inMenu, New BarMenuItem(), CType(New ToolStripButton(), ToolStripItem))
             AddHandler t.Click, Sub() PerformClick(link)
             Return t
         End Function
@@ -325,6 +325,22 @@ Namespace DevExpress.XtraBars
                 End Try
             End If
         End Sub
+    End Class
+
+    ''' <summary>A bar item in a menu. Its shortcut is taken only while the focus is inside the form that holds its bar, as
+    ''' a bar manager's are (Mono offers a key to every menu item of the program, and all screens share the main window).</summary>
+    Friend Class BarMenuItem
+        Inherits ToolStripMenuItem
+        Protected Overrides Function ProcessCmdKey(ByRef m As Message, keyData As Keys) As Boolean
+            Dim top As ToolStripItem = Me
+            Do While top.OwnerItem IsNot Nothing
+                top = top.OwnerItem
+            Loop
+            Dim form = top.Owner?.FindForm()
+            Dim focused = Control.FromHandle(m.HWnd)
+            If form IsNot Nothing AndAlso focused IsNot Nothing AndAlso focused IsNot form AndAlso Not form.Contains(focused) Then Return False
+            Return MyBase.ProcessCmdKey(m, keyData)
+        End Function
     End Class
 
     Public Class BarButtonItem
@@ -460,7 +476,7 @@ Namespace DevExpress.XtraBars
         End Sub
 
         Protected Friend Overrides Function CreateStripItem(inMenu As Boolean, link As BarItemLink) As ToolStripItem
-            Dim t As ToolStripDropDownItem = If(inMenu, New ToolStripMenuItem(), CType(New ToolStripDropDownButton(), ToolStripDropDownItem))
+            Dim t As ToolStripDropDownItem = If(inMenu, New BarMenuItem(), CType(New ToolStripDropDownButton(), ToolStripDropDownItem))
             BarManager.FillDropDown(t.DropDownItems, ItemLinks)
             AddHandler t.DropDownOpening, Sub()
                                               RaisePopup()

@@ -82,11 +82,16 @@ Partial Public Class CdslNsdlMastersTests
 
     ''' <summary>Clicks the screen's toolbar button of that name (the screens built on FrmLdBase have it on their menu bar).</summary>
     Private Shared Function PoaClick(screen As Form, button As String, Optional reply As String = "OK") As List(Of String)
-        Dim holder As Object = If(screen.GetType().GetProperty("mnuBarAutomate", PoaAny) IsNot Nothing, PoaMember(screen, "mnuBarAutomate"), screen)
-        Dim bar = CType(holder.GetType().GetProperties(PoaAny).First(Function(p) p.PropertyType Is GetType(DevExpress.XtraBars.BarManager)).GetValue(holder), DevExpress.XtraBars.BarManager)
-        Dim item = bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = button)
+        Dim item = PoaItem(screen, button)
         Assert.True(item.Enabled, button & " is disabled")
         Return PoaReplying(reply, Sub() item.PerformClick())
+    End Function
+
+    ''' <summary>The screen's toolbar button of that name.</summary>
+    Private Shared Function PoaItem(screen As Form, button As String) As DevExpress.XtraBars.BarItem
+        Dim holder As Object = If(screen.GetType().GetProperty("mnuBarAutomate", PoaAny) IsNot Nothing, PoaMember(screen, "mnuBarAutomate"), screen)
+        Dim bar = CType(holder.GetType().GetProperties(PoaAny).First(Function(p) p.PropertyType Is GetType(DevExpress.XtraBars.BarManager)).GetValue(holder), DevExpress.XtraBars.BarManager)
+        Return bar.Items.Cast(Of DevExpress.XtraBars.BarItem)().First(Function(i) i.Name = button)
     End Function
 
     ''' <summary>The rows the query gives, read as the program reads its tables.</summary>
@@ -503,9 +508,16 @@ Partial Public Class CdslNsdlMastersTests
                 Dim shown As List(Of String) = Nothing
                 Dim screen = PoaOpened(menu, "cdslpoa", "frmMasterPOA", shown)
                 ' The second tab lists the DP's signatory and REF2601's stored signature (db/152) under their headers.
-                Assert.Equal({"No.=1|Authorised Signatory=A11 SIGNATORY", "Int.Ref=REF2601|Master POA ID=2201000000000001|Sign Number=1|Status=|Scan=1"},
+                Assert.Equal({"No.=1|Authorised Signatory=A11 SIGNATORY", "Int.Ref=REF2601|Master POA ID=2201000000000001|Sign Number=1|Status=Setup|Scan=1"},
                              From n In {"grVwAuthSign", "grVWNumofSignatures"} Let v = CType(PoaMember(screen, n), DevExpress.XtraGrid.Views.Grid.GridView) From r In Enumerable.Range(0, v.RowCount)
                              Select String.Join("|", From c In v.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)() Select c.Caption & "=" & Convert.ToString(v.GetRowCellValue(r, c))))
+                ' Ctrl+A typed in a screen opened in front of it (the courier master's code box) adds there alone.
+                Dim courier = PoaOpened(menu, "mnuCDSLCourierMaster", "FrmCDSLCourierMaster", shown)
+                Dim code = CType(PoaMember(courier, "ctxtCode"), Control).Controls(0)
+                code.Focus()
+                GetType(Control).GetMethod("ProcessCmdKey", PoaAny).Invoke(code, {Message.Create(code.Handle, &H100, CType(Keys.A, IntPtr), IntPtr.Zero), Keys.Control Or Keys.A})
+                Assert.Equal({True, False}, From f In {courier, screen} Select PoaItem(f, "Save").Enabled)
+                courier.Dispose()
                 Dim kept = "select concat_ws('|', ccity, (select string_agg(casname, ',') from tblcdslpoaasnames), (select string_agg(concat_ws('|', cmasterpoaid, nsignaturenumber, cstatusflag, length(pscannedimage)), ',') from tblcdslpoamultiplesigns where cmasterpoaid like '220100000000000_')) from tblcdslmasterpoa where cmasterpoaid = '2201000000000001'"
                 PoaClick(screen, "Add")
                 LeaveTyped(PoaMember(screen, "ctxtUniqueRef"), "2201000000000002")
@@ -524,7 +536,7 @@ Partial Public Class CdslNsdlMastersTests
                 Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Saved Successfully"))
                 Assert.Equal(3, ftp.Received.Count)
                 ' The added POA takes none of REF2601's signatures, which stay with their picture.
-                Assert.Equal("MUMBAI|A11 SIGNATORY|2201000000000001|1|A|62", CStr(PoaRows(kept).Rows(0)(0)))
+                Assert.Equal("MUMBAI|A11 SIGNATORY|2201000000000001|1|S|62", CStr(PoaRows(kept).Rows(0)(0)))
                 Assert.Equal("12345678|GUPTA CAPITAL LTD|BENGALURU|KARNATAKA|1|1|1|MS|2|S",
                              PoaRows("select ndpid, caccountname, ccity, cstate, ncustomerstatuscode, ncustomersubstatuscode, nstatementfrequency, ctitle, nmappingflag, cstatusflag from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).Single())
 
@@ -550,7 +562,7 @@ Partial Public Class CdslNsdlMastersTests
                     PoaClick(screen, "Edit")
                     PoaMember(screen, "ctxtCity").Text = city
                     Assert.Contains(PoaClick(screen, "Save", "Yes"), Function(m) m.EndsWith(": Record Updated Successfully"))
-                    Assert.Equal(city & "|A11 SIGNATORY|2201000000000001|1|A|62", CStr(PoaRows(kept).Rows(0)(0)))
+                    Assert.Equal(city & "|A11 SIGNATORY|2201000000000001|1|S|62", CStr(PoaRows(kept).Rows(0)(0)))
                     Assert.Equal(1, CType(PoaMember(screen, "grVWNumofSignatures"), DevExpress.XtraGrid.Views.Grid.GridView).RowCount)
                 Next
                 PoaClick(screen, "Browse", "2201000000000002")
@@ -561,7 +573,7 @@ Partial Public Class CdslNsdlMastersTests
                 Assert.Equal(0, PoaRows("select 1 from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'").Rows.Count)
                 Assert.Equal(1, PoaRows("select 1 from tblcdslmasterpoa where cmasterpoaid = '2201000000000001'").Rows.Count)
             Finally
-                PoaLeave(menu, "cdslpoa")
+                PoaLeave(menu, "cdslpoa", "mnuCDSLCourierMaster")
                 PoaRows("delete from tblcdslmasterpoa where cmasterpoaid = '2201000000000002'")
                 PoaRows("delete from tblcdslpoaasnames where casname = 'A11 SIGNATORY'")
                 PoaRows("update tblcdslmasterpoa set ccity = 'MUMBAI' where cmasterpoaid = '2201000000000001'")
