@@ -538,7 +538,7 @@ Partial Public Class FrmCore
     Private Sub CommonAfterOperation_Common(Optional ByRef grVwFirmDetails As GridView = Nothing)
 
         Dim lchkCboEditFirmNo As Control
-        mnuBarAutomate.moLdcommFunc.LD_ClearControls(Me.ParentForm)
+        mnuBarAutomate.moLdcommFunc.LD_ClearControls(Me)
 
         ' Searched by name through the whole control tree; forms without that combo skip this
         ' step.

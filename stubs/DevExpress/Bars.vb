@@ -328,7 +328,8 @@ Namespace DevExpress.XtraBars
     End Class
 
     ''' <summary>A bar item in a menu. Its shortcut is taken only while the focus is inside the form that holds its bar, as
-    ''' a bar manager's are (Mono offers a key to every menu item of the program, and all screens share the main window).</summary>
+    ''' a bar manager's are (Mono offers a key to every menu item of the program, and all screens share the main window);
+    ''' a sub-menu's shortcut opens it.</summary>
     Friend Class BarMenuItem
         Inherits ToolStripMenuItem
         Protected Overrides Function ProcessCmdKey(ByRef m As Message, keyData As Keys) As Boolean
@@ -339,6 +340,8 @@ Namespace DevExpress.XtraBars
             Dim form = top.Owner?.FindForm()
             Dim focused = Control.FromHandle(m.HWnd)
             If form IsNot Nothing AndAlso focused IsNot Nothing AndAlso focused IsNot form AndAlso Not form.Contains(focused) Then Return False
+            ' A sub-menu's shortcut opens it, as its mnemonic does (Mono takes it as a click, which opens nothing).
+            If HasDropDownItems AndAlso Enabled AndAlso Available AndAlso Parent IsNot Nothing AndAlso keyData = ShortcutKeys Then Return ProcessMnemonic(ChrW(0))
             Return MyBase.ProcessCmdKey(m, keyData)
         End Function
     End Class

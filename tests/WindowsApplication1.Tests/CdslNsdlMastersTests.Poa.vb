@@ -517,6 +517,15 @@ Partial Public Class CdslNsdlMastersTests
                 code.Focus()
                 GetType(Control).GetMethod("ProcessCmdKey", PoaAny).Invoke(code, {Message.Create(code.Handle, &H100, CType(Keys.A, IntPtr), IntPtr.Zero), Keys.Control Or Keys.A})
                 Assert.Equal({True, False}, From f In {courier, screen} Select PoaItem(f, "Save").Enabled)
+                ' Alt+M there opens the main window's Master menu.
+                GetType(Control).GetMethod("ProcessCmdKey", PoaAny).Invoke(code, {Message.Create(code.Handle, &H104, CType(Keys.M, IntPtr), IntPtr.Zero), Keys.Alt Or Keys.M})
+                Dim master = CType(menu.MainMenuStrip.Items("Master"), ToolStripMenuItem)
+                Assert.True(master.DropDown.Visible)
+                master.HideDropDown()
+                ' The courier's Save, No, clears the courier and leaves the POA master's fields.
+                PoaMember(courier, "ctxtCode").Text = "CR9"
+                PoaClick(courier, "Save", "No")
+                Assert.Equal("|SHARMA FINANCE LTD", PoaMember(courier, "ctxtCode").Text & "|" & PoaMember(screen, "ctxtFirstName").Text)
                 courier.Dispose()
                 Dim kept = "select concat_ws('|', ccity, (select string_agg(casname, ',') from tblcdslpoaasnames), (select string_agg(concat_ws('|', cmasterpoaid, nsignaturenumber, cstatusflag, length(pscannedimage)), ',') from tblcdslpoamultiplesigns where cmasterpoaid like '220100000000000_')) from tblcdslmasterpoa where cmasterpoaid = '2201000000000001'"
                 PoaClick(screen, "Add")
