@@ -40,10 +40,12 @@ Module modAutoUpdate
             If String.Compare(CalledBy.Trim, "HO") <> 0 Then
                 Dim wbserviceurl As String = String.Format("{0}FileCheck.aspx?lcString={1}&lcType=SETUP", WebServerIp, lnProductVersion)
                 Dim myHttpWebRequest As HttpWebRequest = DirectCast(WebRequest.Create(wbserviceurl), HttpWebRequest)
-                Dim myHttpWebResponse As HttpWebResponse = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
-                Dim myStreamReader As New System.IO.StreamReader(myHttpWebResponse.GetResponseStream)
-                Dim Handel As String = myStreamReader.ReadToEnd.Substring(0, 2)
-                lcSETUP = (String.Compare(Handel, "99") = 0)
+                Using myHttpWebResponse As HttpWebResponse = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
+                    Using myStreamReader As New System.IO.StreamReader(myHttpWebResponse.GetResponseStream)
+                        Dim Handel As String = myStreamReader.ReadToEnd.Substring(0, 2)
+                        lcSETUP = (String.Compare(Handel, "99") = 0)
+                    End Using
+                End Using
             End If
             zip.UnlockComponent("YOUR_CHILKAT_UNLOCK_CODE")
             If String.Compare(CalledBy.Trim, "HO") <> 0 Then
@@ -58,6 +60,7 @@ Module modAutoUpdate
                     Try
                         client.DownloadFile(darray, myfilename)
                     Catch ex As Exception
+                        Return "01" & ex.Message
                     End Try
                 End If
                 darray = WebServerIp + "update/ZENSATRO.zip"
@@ -65,6 +68,7 @@ Module modAutoUpdate
                 Try
                     client.DownloadFile(darray, myfilename)
                 Catch ex As Exception
+                    If lcSETUP = False Then Return "01" & ex.Message
                 End Try
             End If
             If File.Exists(AutoUpdatePath & "\ZENSATRO Setup.zip") = True Then
@@ -77,6 +81,10 @@ Module modAutoUpdate
                     lcdestination = TempPath & "\ZENSATRO Setup.exe"
                 End If
                 lnfileversion = Nothing
+            End If
+            If lcSETUP = True AndAlso lcdestination = String.Empty Then
+                Directory.Delete(TempPath, True)
+                Return "01" & "Same or below Version found in Server Directory. Contact System Administrator"
             End If
             If lcSETUP = False Then
                 If File.Exists(AutoUpdatePath & "\ZENSATRO.zip") = True Then

@@ -46,9 +46,20 @@ Public Class AutoUpdateTests
         Assert.Equal("installed", File.ReadAllText(Path.Combine(InstallDir, "ZENSATRO.exe")))
     End Sub
 
-    ' Serves FileCheck.aspx ("01": no setup) and update/ZENSATRO.zip, starts the program's entry point (Sub Main) as a branch ("BR") with
-    ' version 100, and answers each message box the updater shows.
-    Private Shared Sub RunUpdater(zipBytes As Byte())
+    <Fact>
+    Public Sub AFailedSetupDownloadEndsTheUpdaterWithAMessage()
+        File.WriteAllText(Path.Combine(InstallDir, "ZENSATRO.exe"), "installed")
+        Dim started As Date = Now
+
+        RunUpdater(Nothing, "99")
+
+        Assert.True(Now < started.AddSeconds(30), "the updater hung after the setup download failed")
+        Assert.Equal("installed", File.ReadAllText(Path.Combine(InstallDir, "ZENSATRO.exe")))
+    End Sub
+
+    ' Serves FileCheck.aspx (check: "01" no setup, "99" setup) and update/ZENSATRO.zip, starts the program's entry point (Sub Main) as a
+    ' branch ("BR") with version 100, answers each message box the updater shows and, past 30 seconds, closes its window.
+    Private Shared Sub RunUpdater(zipBytes As Byte(), Optional check As String = "01")
         Environment.SetEnvironmentVariable("temp", Directory.CreateDirectory(Path.Combine(Root, Guid.NewGuid().ToString("N"))).FullName)
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
         probe.Start()
@@ -66,7 +77,7 @@ Public Class AutoUpdateTests
                                                   Return
                                               End Try
                                               Dim body As Byte() = Nothing
-                                              If context.Request.Url.AbsolutePath.EndsWith("/FileCheck.aspx") Then body = Text.Encoding.ASCII.GetBytes("01")
+                                              If context.Request.Url.AbsolutePath.EndsWith("/FileCheck.aspx") Then body = Text.Encoding.ASCII.GetBytes(check)
                                               If context.Request.Url.AbsolutePath.EndsWith("/update/ZENSATRO.zip") Then body = zipBytes
                                               If body Is Nothing Then
                                                   context.Response.StatusCode = 404
@@ -78,9 +89,10 @@ Public Class AutoUpdateTests
                                       End Sub)
             serving.IsBackground = True
             serving.Start()
+            Dim deadline As Date = Now.AddSeconds(30)
             Dim answer As EventHandler = Sub(sender, e)
                                              For Each shown As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                                 If shown.Modal Then shown.Close()
+                                                 If shown.Modal OrElse Now > deadline Then shown.Close()
                                              Next
                                          End Sub
             AddHandler Application.Idle, answer
