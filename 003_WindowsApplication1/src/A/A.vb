@@ -14,11 +14,11 @@ Namespace Global.A
             ' The list is rebuilt before every walk because EnableControl1 reads it through
             ' Contains.
             Add_ArrTypeToBeEnableOrDisableByUserCode()
-            EnableDisablePageControl_Rec(ctrl1, True, ClmnName, True)
+            EnableDisablePageControl_Rec(ctrl1, True, ClmnName, EnableGridEditMode)
         End Sub
         Public Shared Sub DisablePageControl(ByVal ctrl1 As Object, Optional ByVal ClmnName As ColumnNameInfo = Nothing, Optional ByVal EnableGridEditMode As Boolean = True)
             Add_ArrTypeToBeEnableOrDisableByUserCode()
-            EnableDisablePageControl_Rec(ctrl1, False, ClmnName, True)
+            EnableDisablePageControl_Rec(ctrl1, False, ClmnName, EnableGridEditMode)
         End Sub
 
         Private Shared Sub Add_ArrTypeToBeEnableOrDisableByUserCode()
@@ -61,10 +61,14 @@ Namespace Global.A
 
             strTypeName = ctrl.GetType.FullName
 
-            ' A type whose full name ends in "Edit" is matched below by its grandparent type's
-            ' full name, not its own.
-            If strTypeName.EndsWith("Edit") Then
-                strTypeName = ctrl.GetType.BaseType.BaseType.FullName
+            ' A type that is not itself listed is matched below by its grandparent type's full
+            ' name when its own full name ends in "Edit", otherwise by its listed parent type's.
+            If Not arrTypeToBeEnableOrDisableByUserCode.Contains(ctrl.GetType) Then
+                If strTypeName.EndsWith("Edit") Then
+                    strTypeName = ctrl.GetType.BaseType.BaseType.FullName
+                ElseIf arrTypeToBeEnableOrDisableByUserCode.Contains(ctrl.GetType.BaseType) Then
+                    strTypeName = ctrl.GetType.BaseType.FullName
+                End If
             End If
 
             ' Untagged controls always pass this filter. Tagged controls must match the column
