@@ -237,7 +237,7 @@ Namespace Global.A
                     End If
 
 
-                End If
+                Else
 
                 ' From here the query is built as ten segments, two for each report-type case
                 ' above. The segment at 230 follows Case 0's column fragments under head 196888,
@@ -609,6 +609,7 @@ Namespace Global.A
                     collectText = collectText & LanguageTb.vbLanguageText(196835)
                     collectText = collectText & strOperator.Trim.Replace("'", "''") & LanguageTb.vbLanguageText(14452)
 
+                End If
                 End If
 
                 ' Option Compare Text makes this = comparison case-insensitive. The nonce is
