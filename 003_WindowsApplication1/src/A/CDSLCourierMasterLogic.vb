@@ -104,6 +104,7 @@ Namespace Global.A
             End With
             Dim returnValues() As String
             returnValues = Split(searchForm.pcSearchRetString, Resources.Tilda)
+            searchForm.Dispose()
             ' An empty or separator-free return splits into a single part, so a cancelled search
             ' seeks no row. Part 0 is the key.
             If returnValues.Count > 1 Then
@@ -137,11 +138,13 @@ Namespace Global.A
                 .ShowDialog(moCourierMaster)
                 ' A cancelled browse leaves the return string as Nothing, and nothing is sought.
                 If .pcBrowRetString Is Nothing Then
+                    .Dispose()
                     Exit Sub
                 End If
             End With
             Dim returnValues() As String
             returnValues = Split(browseForm.pcBrowRetString, csCol3BrowseSeparator)
+            browseForm.Dispose()
             If returnValues.Count > 0 Then
                 Dim filterText As String
                 filterText = String.Format(Resources.cFilterRowByColVal, returnValues(0))
