@@ -318,7 +318,7 @@ Partial Module generalmodule
                 Dim success As Boolean
                 success = zip1.UnlockComponent("YOUR_CHILKAT_UNLOCK_CODE")
                 zip1.TempDir = Application.StartupPath
-                zip1.AppendFromDir = True
+                zip1.AppendFromDir = Environment.CurrentDirectory
                 zip1.AppendOneFileOrDir(filenameToZip, False)
                 zip1.WriteZipAndClose()
                 zip1.Dispose()

@@ -229,7 +229,7 @@ Partial Public Class DataService
                 ' Temporary files go to the same folder that export files are downloaded into.
                 zip1.TempDir = ConfigurationManager.AppSettings("CCM_TEMPZIP_PATH")
 
-                zip1.AppendFromDir = True
+                zip1.AppendFromDir = Environment.CurrentDirectory
                 Dim ok As Boolean = zip1.AppendOneFileOrDir(filenameToZip, False)
 
                 Dim bok As Boolean = zip1.WriteZipAndClose()

@@ -114,7 +114,7 @@ Partial Module CommonQuery
                 Dim t0 As Boolean = GenZip.UnlockComponent(mdlExecuteQueries.FC_G_SQL_1(4901185))
                 ' Temporary files go in a folder under the application's startup path.
                 GenZip.TempDir = Application.StartupPath & mdlExecuteQueries.FC_G_SQL_1(2737141)
-                GenZip.AppendFromDir = True
+                GenZip.AppendFromDir = Environment.CurrentDirectory
                 Dim t1 As Boolean
                 t1 = GenZip.AppendOneFileOrDir(Src, False)
                 Dim t2 As Boolean = GenZip.WriteZipAndClose()
