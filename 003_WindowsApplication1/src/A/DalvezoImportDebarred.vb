@@ -113,7 +113,12 @@ Partial Friend Class DalvezoImportDebarred
                 Exit Sub
             Else
                 WindowsApplication1.WaitForm.Instance("Please Wait Importing...", Me) = True
+                FileImportPath = SourceFilePath.Name
+                strtargetfile = lffpathgeneration & "\" & FileImportPath
                 MyCommon.CreateDirectory(lffpathgeneration, FileImportPath) 'create the folder to keep transhist file
+                If Not String.Equals(SourceFilePath.FullName, Path.GetFullPath(strtargetfile), StringComparison.OrdinalIgnoreCase) Then
+                    FileCopy(SourceFilePath.FullName, strtargetfile)
+                End If
 
                 ' The format check reads the path in the edit box, not the copy in the work
                 ' folder.
@@ -131,6 +136,7 @@ Partial Friend Class DalvezoImportDebarred
                 WindowsApplication1.WaitForm.Instance("Please Wait Importing...", Nothing) = False
             End If
         Catch ex As Exception
+            WindowsApplication1.WaitForm.Instance("Please Wait Importing...", Nothing) = False
             MyCommon.ShowErrorMessage(ex, Me)
         End Try
     End Sub
@@ -150,6 +156,7 @@ Partial Friend Class DalvezoImportDebarred
     Private Sub lmasgetcitationid()
         Try
             'New functionality for citation id
+            activecitationid = String.Empty
             Dim Strgetclientdebarredmasterdetails As String
             ' Mode 1 returns one row, and its first cell becomes the citation id used by the
             ' import.
@@ -157,6 +164,7 @@ Partial Friend Class DalvezoImportDebarred
             Dim dt_masterinfor As DataTable = MyCommon.Fetch(Strgetclientdebarredmasterdetails, GISINTERFACE)
             If dt_masterinfor Is Nothing Or IsDBNull(dt_masterinfor) Then
                 Dim msg = XtraMessageBox.Show("Import File format not expected format. Cannot proceed the Insert process.")
+                Exit Sub
             End If
             If IsDBNull(dt_masterinfor.Rows(0)(0)) Then
                 Dim msg = XtraMessageBox.Show("Import File format not expected format. Cannot proceed the Insert process.")
@@ -188,6 +196,9 @@ Partial Friend Class DalvezoImportDebarred
         ' This has to run before blnDalvezoData, because it sets activecitationid, which is
         ' passed to the import procedure.
         lmasgetcitationid()
+        If String.IsNullOrEmpty(activecitationid) Then
+            Return False
+        End If
         Return True
     End Function
 
@@ -211,7 +222,7 @@ Partial Friend Class DalvezoImportDebarred
 
         ' A reply that starts with "1#" means success, and the text after the prefix is shown.
         ' "1#Done" shows "Done".
-        If errmsg.Substring(0, 2) = "1#" Then
+        If errmsg IsNot Nothing AndAlso errmsg.StartsWith("1#", StringComparison.Ordinal) Then
             'Check whether the Proc to execute successfully
             UserMessageBox(errmsg.Substring(2), "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
         Else
