@@ -207,7 +207,7 @@ Module DataRouter
 
     ''' <summary>
     ''' Unlike ExecuteProcedureDataSet, this method does not decrypt the statements. Any exception
-    ''' is swallowed without a message and yields Nothing.
+    ''' sets errorMessage to its message and yields Nothing.
     ''' </summary>
     Friend Function ExecuteProcedureDataSetOnConnection(ByVal procedureName As String, ByVal parameters As ArrayList, ByVal procedureFlag As Long, ByVal sqlStatements As ArrayList, ByRef errorMessage As String, ByVal connection As Oracle.ManagedDataAccess.Client.OracleConnection) As DataSet
         Try
@@ -217,6 +217,7 @@ Module DataRouter
                 Return ServiceDataAccess.ExecuteProcedureDataSetOnConnection(procedureName, parameters, procedureFlag, sqlStatements, errorMessage)
             End If
         Catch ex As Exception
+            errorMessage = ex.Message
             Return Nothing
         End Try
     End Function
