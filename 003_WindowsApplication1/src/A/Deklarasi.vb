@@ -105,12 +105,14 @@ Partial Module Deklarasi
                 isOK = processSendFileSFTP.AuthenticatePw(UsernameParam, PasswordParam)
                 If Not isOK Then
                     Dim resMessage As DialogResult = ShowMessageInformation("Error SSH " + vbCrLf + vbCrLf + processSendFileSFTP.LastErrorText, "SSH - Information", MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
+                    processSendFileSFTP.Disconnect()
                     Return New Tuple(Of Chilkat.SFtp, Boolean)(Nothing, False)
                 End If
 
                 isOK = processSendFileSFTP.InitializeSftp()
                 If Not isOK Then
                     ShowMessageInformation("Error SFTP Initialize " + vbCrLf + vbCrLf + processSendFileSFTP.LastErrorText, "SSH - Information", MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
+                    processSendFileSFTP.Disconnect()
                     Return New Tuple(Of Chilkat.SFtp, Boolean)(Nothing, False)
                 End If
 
@@ -142,7 +144,7 @@ Partial Module Deklarasi
             Logger.WriteLog(LogCategory.Trace, "MySFTP_Connect FilePath:" + HostParam.Substring(7))
 
 
-            Dim sftp As New Renci.SshNet.SftpClient(HostParam.Substring(7), Convert.ToInt32(PortParam), UsernameParam.Trim, PasswordParam.Trim)
+            Using sftp As New Renci.SshNet.SftpClient(HostParam.Substring(7), Convert.ToInt32(PortParam), UsernameParam.Trim, PasswordParam.Trim)
             sftp.Connect()
             If sftp.IsConnected Then
                 Logger.WriteLog(LogCategory.Trace, "MySFTP_Read FilePathDestination:" + FilePathParam)
@@ -153,10 +155,13 @@ Partial Module Deklarasi
                     ' login directory.
                     sftp.DownloadFile(Path.GetFileName(FilePathParam), fs)
                 End Using
+                Return New Tuple(Of Chilkat.SFtp, Boolean)(Nothing, True)
             End If
-            sftp.Dispose()
+            End Using
+            Return New Tuple(Of Chilkat.SFtp, Boolean)(Nothing, False)
         Catch ex As Exception
             KonversiBahasaEx(ex, Nothing)
+            Return New Tuple(Of Chilkat.SFtp, Boolean)(Nothing, False)
         End Try
     End Function
 
@@ -165,7 +170,7 @@ Partial Module Deklarasi
 
 
         Try
-            Logger.WriteLog(LogCategory.Trace, "MySFTP_Write Host: " + HostParam.Substring(7))
+            Logger.WriteLog(LogCategory.Trace, "MySFTP_Write Host: " + HostParam)
             Logger.WriteLog(LogCategory.Trace, "MySFTP_Write Port: " + CStr(PortParam))
             Logger.WriteLog(LogCategory.Trace, "MySFTP_Write Username:" + UsernameParam)
             Logger.WriteLog(LogCategory.Trace, "MySFTP_Write Password:" + "********")
@@ -198,21 +203,24 @@ Partial Module Deklarasi
             Logger.WriteLog(LogCategory.Trace, "MySFTP_Write Password:" + "********")
 
             ' Username and password are trimmed here, unlike on the Chilkat path.
-            Dim sftp As New Renci.SshNet.SftpClient(HostParam.Substring(7), Convert.ToInt32(PortParam), UsernameParam.Trim, PasswordParam.Trim)
+            Using sftp As New Renci.SshNet.SftpClient(HostParam.Substring(7), Convert.ToInt32(PortParam), UsernameParam.Trim, PasswordParam.Trim)
             sftp.Connect()
             If sftp.IsConnected Then
 
                 Using fs = File.OpenRead(FilePathParam)
                     sftp.UploadFile(fs, Path.GetFileName(FilePathParam))
                 End Using
+                Return New Tuple(Of Chilkat.SFtp, Boolean)(Nothing, True)
             End If
-            sftp.Dispose()
+            End Using
+            Return New Tuple(Of Chilkat.SFtp, Boolean)(Nothing, False)
         Catch ex As Exception
             Logger.WriteLog(LogCategory.Trace, "MySFTP_Write Password:" + ex.Message + ex.StackTrace)
             If ex.InnerException IsNot Nothing Then
                 Logger.WriteLog(LogCategory.Trace, "MySFTP_Write Password:" + ex.InnerException.ToString())
             End If
             KonversiBahasaEx(ex, Nothing)
+            Return New Tuple(Of Chilkat.SFtp, Boolean)(Nothing, False)
         End Try
     End Function
 
@@ -243,9 +251,9 @@ Partial Module Deklarasi
 
                 Logger.WriteLog(LogCategory.Trace, "TransferFileByFTP Start {TI_ADMIN/TI_USER/VIEW_ONLY_TI}")
                 ' This route does not use destinationFileName or DestinationDir for naming; the
-                ' remote file takes the local file's name. The returned tuple is not inspected, so
-                ' this branch goes on to Return True.
+                ' remote file takes the local file's name.
                 Dim ftpConn As Tuple(Of Chilkat.SFtp, Boolean) = MySFTP_Write(sftpHost, sftpPort, sftpUserName, sftpPassword, destinationFileName, localFileDirectory)
+                If ftpConn Is Nothing OrElse ftpConn.Item2 = False Then Return False
 
             Else
                 Logger.WriteLog(LogCategory.Trace, "TransferSFtpDocument Start")
