@@ -67,7 +67,7 @@ Namespace Global.A
 
 			Dim items() As String = Split(lFrmCommonBrowse.pcBrowRetString, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4386))
 
-			If items.Count > 0 Then
+			If items.Count > 1 Then
 				Dim lcCntlFieldSearchStr As String
 				lcCntlFieldSearchStr = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4389) & items(1) & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4414)
 
