@@ -303,28 +303,32 @@ Module ErrorHandler
 
     End Function
     Private Sub LogError(ByVal message As String, ByVal errNumber As String, ByVal procedureName As String, ByVal sourceName As String, ByVal extraInfo As String)
+        Dim connection As Oracle.ManagedDataAccess.Client.OracleConnection = New Oracle.ManagedDataAccess.Client.OracleConnection
+        Dim command As Oracle.ManagedDataAccess.Client.OracleCommand = Nothing
         Try
             Dim connectionString As String
             Dim sqlText As String = ""
-            Dim connection As Oracle.ManagedDataAccess.Client.OracleConnection = New Oracle.ManagedDataAccess.Client.OracleConnection
             connectionString = GetString(1216839) & AppGlobals.ConnDataSource & GetString(69275) & AppGlobals.ConnUserId & GetString(1216856) & AppGlobals.ConnPasswords(0) & GetString(1216883)
             If message.Trim.Length > 2000 Then message = message.Substring(0, 2000)
             Dim extraText As String = String.Empty
             If extraInfo IsNot Nothing Then extraText = extraInfo
             CCMService.Common.Logger.WriteErrorLog(New CCMService.Common.ServiceError(message, errNumber, procedureName, sourceName, AppGlobals.ConnDataSource, extraText))
+            connection.Dispose()
             connection = New Oracle.ManagedDataAccess.Client.OracleConnection(connectionString)
             connection.Open()
-            Dim command As Oracle.ManagedDataAccess.Client.OracleCommand
             Dim affectedRows As Integer = 0
             sqlText = ""
             sqlText = sqlText & GetString(6623036)
             sqlText = sqlText & GetString(6623234)
             sqlText = sqlText & GetString(6623357) & Replace(sourceName, "'", "''") & GetString(741892) & Replace(procedureName, "'", "''") & GetString(741892) & errNumber & GetString(741892) & Replace(message.Trim(), "'", "''") & GetString(741892) & AppGlobals.ConnDataSource & GetString(741892)
-            sqlText = sqlText & AppGlobals.ConnPasswords(0) & GetString(741892) & AppGlobals.LoginUser & GetString(6623376)
+            sqlText = sqlText & "" & GetString(741892) & AppGlobals.LoginUser & GetString(6623376)
             command = New Oracle.ManagedDataAccess.Client.OracleCommand(sqlText, connection)
             affectedRows = command.ExecuteNonQuery()
         Catch ex As Exception
             AppGlobals.HandleError(ex, GetString(6623475))
+        Finally
+            If command IsNot Nothing Then command.Dispose()
+            If connection IsNot Nothing Then connection.Dispose()
         End Try
     End Sub
     Private Sub PromptErrorLog()
