@@ -13,8 +13,9 @@ Partial Friend Class FrmSpreadSheet
         frmObj.ShowExportToPdf = ShowExportToPdf
         Try
             ' A Nothing path throws here, and the error is reported through CatchOperations.
-            If String.IsNullOrEmpty(pcFilePath.Trim()) Then Return
+            If String.IsNullOrEmpty(pcFilePath.Trim()) Then WaitForm.Instance("Loading...", Nothing) = False : Return
             If Not System.IO.File.Exists(pcFilePath) Then
+                WaitForm.Instance("Loading...", Nothing) = False
                 GeneralModule.ZensatroShowMessage("File specified doesn't exits.", "Spread Sheet", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Nothing)
                 Return
             End If

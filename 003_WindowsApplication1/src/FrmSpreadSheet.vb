@@ -98,9 +98,9 @@ Partial Friend Class FrmSpreadSheet
         Try
             Dim lcPath As String = Nothing
             lcPath = loSSHelper.ShowSaveFileDialog(loSSHelper.PDF(ReportHelper.ExportInfo.Title), loSSHelper.PDF(ReportHelper.ExportInfo.Filter), mcFileName)
-            WaitForm.Instance("Exporting...") = True
             ' An empty path means there is nothing to export, so return without writing a file.
             If lcPath.Equals(String.Empty) Then Exit Sub
+            WaitForm.Instance("Exporting...") = True
             Dim fileName As New System.IO.FileInfo(lcPath)
             SpreadsheetCtrl.ExportToPdf(lcPath)
             WaitForm.Instance("Loading...") = False

@@ -196,12 +196,13 @@ Partial Friend Class FrmSpreadSheet
 
             If pIncludeColumnsCaption = True Then
 
-                ' Captions are first copied by position, pairing table column i with grid column
-                ' i. The join below then pairs columns by field name, and where a name matches,
-                ' its caption overwrites the positional one.
+                ' Captions are first copied from the grid column with the same field name. The
+                ' join below then pairs columns by field name, and where a name matches,
+                ' its caption overwrites the earlier one.
                 For i As Integer = 0 To dt.Columns.Count - 1
-                    If Trim(pGridView.Columns.Item(i).Caption) <> "" Then
-                        dt.Columns.Item(i).Caption = pGridView.Columns.Item(i).Caption
+                    Dim gridCol = pGridView.Columns.ColumnByFieldName(dt.Columns.Item(i).ColumnName)
+                    If gridCol IsNot Nothing AndAlso Trim(gridCol.Caption) <> "" Then
+                        dt.Columns.Item(i).Caption = gridCol.Caption
                     End If
                 Next
 
@@ -264,7 +265,7 @@ Partial Friend Class FrmSpreadSheet
 
             Call ExportToSpreadSheet(dsTmpHd, pForm, pUsedFilters, pFileName, pSheetCaption, pHostMode, True)
         Finally
-            If Not dsTmpHd Is Nothing Then dsTmpHd.Dispose()
+            If Not dsTmpHd Is Nothing Then dsTmpHd.Tables.Clear() : dsTmpHd.Dispose()
             dsTmpHd = Nothing
         End Try
     End Sub
@@ -280,10 +281,12 @@ Partial Friend Class FrmSpreadSheet
                 ' A blank or whitespace name returns silently. A Nothing name throws on Trim and
                 ' is passed to the error handler below.
                 If String.IsNullOrEmpty(pFileName.Trim) Then
+                    WaitForm.Instance.Visible = False
                     Exit Sub
                 End If
 
                 If Not System.IO.File.Exists(pFileName) Then
+                    WaitForm.Instance.Visible = False
                     DevExpress.XtraEditors.XtraMessageBox.Show(ERROR_MSG_EXPORT, MSGBOX_ERROR_CAPTION, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
