@@ -120,7 +120,7 @@ Partial Module [Function]
                 Return False
             End If
         End If
-        For i As Integer = 0 To view.Columns.Count - 1
+        For i As Integer = 0 To Math.Min(view.Columns.Count, ArrCaption.Count) - 1
             view.Columns(i).Caption = ArrCaption(i)
         Next
     End Function
@@ -136,7 +136,7 @@ Partial Module [Function]
                 Return False
             End If
         End If
-        For i As Integer = 0 To table.Columns.Count - 1
+        For i As Integer = 0 To Math.Min(table.Columns.Count, ArrCaption.Count) - 1
             table.Columns(i).Caption = ArrCaption(i)
         Next
     End Function
@@ -153,9 +153,9 @@ Partial Module [Function]
                 dt.Columns(colAdd).ColumnName = sCol
 
                 If colAdd = 0 Then
-                    Ftmp = Ftmp & dt.Columns(colAdd).Caption.ToString.Trim
+                    Ftmp = Ftmp & view.Columns(c).Caption.ToString.Trim
                 Else
-                    Ftmp = Ftmp & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(970285) & dt.Columns(colAdd).Caption.ToString.Trim
+                    Ftmp = Ftmp & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(970285) & view.Columns(c).Caption.ToString.Trim
                 End If
                 colAdd += 1
             End If
@@ -195,16 +195,19 @@ Partial Module [Function]
             Logger.WriteLog(LogCategory.Info, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6608610) & url)
             Logger.WriteLog(LogCategory.Info, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6608643) & body)
             Logger.WriteLog(LogCategory.Info, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6608686) & "***")
-            Dim bytes As Byte() = Encoding.ASCII.GetBytes(body)
+            Dim bytes As Byte() = Encoding.UTF8.GetBytes(body)
             Logger.WriteLog(LogCategory.Info, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6608715) & bytes.Length)
             request.ContentLength = bytes.Length
             request.GetRequestStream().Write(bytes, 0, bytes.Length)
             request.GetRequestStream().Close()
-            Dim response As WebResponse = request.GetResponse()
-            Dim stream As Stream = response.GetResponseStream()
-            Dim reader As New StreamReader(stream, System.Text.Encoding.UTF8)
-            Dim responseText As String = reader.ReadToEnd
-            strRet = responseText
+            Using response As WebResponse = request.GetResponse()
+                Using stream As Stream = response.GetResponseStream()
+                    Using reader As New StreamReader(stream, System.Text.Encoding.UTF8)
+                        Dim responseText As String = reader.ReadToEnd
+                        strRet = responseText
+                    End Using
+                End Using
+            End Using
             Return strRet
         Catch ex As Exception
             Return ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6608750) & ex.Message
@@ -243,10 +246,13 @@ Partial Module [Function]
             Dim request As HttpWebRequest = WebRequest.Create(url)
             request.Method = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6609208)
             request.ContentType = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1934943)
-            Dim response As WebResponse = request.GetResponse()
-            Dim stream As Stream = response.GetResponseStream()
-            Dim reader As New StreamReader(stream)
-            Dim output As String = reader.ReadToEnd()
+            Using response As WebResponse = request.GetResponse()
+                Using stream As Stream = response.GetResponseStream()
+                    Using reader As New StreamReader(stream)
+                        Dim output As String = reader.ReadToEnd()
+                    End Using
+                End Using
+            End Using
 
         Catch ex As Exception
 
@@ -286,6 +292,7 @@ Partial Module [Function]
                 Try
                     Dim responseBytes As Byte() = client.UploadFile(uploadUrl, System.IO.Path.Combine(folderPath, fileName)) 'Upload lên
                     Logger.WriteLog(LogCategory.Info, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6609465))
+                    Return True
 
                 Catch ex As Exception
                     Dim result As System.Windows.Forms.DialogResult = System.Windows.Forms.MessageBox.Show(ex.Message)
