@@ -48,10 +48,12 @@ Partial Module FunctionGlobal
                 ' Host, port, user and password are each encrypted before going to the service,
                 ' and the passive and SSL flags are sent as 1 or 0.
                 blnRes = SSOServiceProxy.CCMService_Proxy.FtpDownloadFile(strLocalPath, objEncrpt, remoteFile, portEncrpt, userEncrpt, pwdEncrpt, IIf(isUsePassive, 1, 0), IIf(isUseSSL, 1, 0), result, False)
-                ' The URL is the client address uppercased with "SGG" removed, then "/FILE_OUT/"
-                ' and the file name. The file is saved as strLocalPath\remoteFile.
-                wb.DownloadFile(SSOServiceProxy.ccm_client.ToUpper.Replace("SGG", "") + "/FILE_OUT/" + remoteFile, strLocalPath + "\" + remoteFile)
-                blnRes = True
+                If blnRes Then
+                    ' The URL is the client address uppercased with "SGG" removed, then "/FILE_OUT/"
+                    ' and the file name. The file is saved as strLocalPath\remoteFile.
+                    wb.DownloadFile(SSOServiceProxy.ccm_client.ToUpper.Replace("SGG", "") + "/FILE_OUT/" + remoteFile, strLocalPath + "\" + remoteFile)
+                    blnRes = True
+                End If
 
             Else
                 Dim strHostKey As String = String.Empty
@@ -96,6 +98,7 @@ Partial Module FunctionGlobal
                             Return False
                         End If
                     End If
+                    blnRes = True
                 Else
                     Logger.WriteLog(CCMService.Common.LogCategory.Debug, "GDS_3:" & CCM_FTP_IP)
                     Logger.WriteLog(CCMService.Common.LogCategory.Debug, "GDS_3:" & CCM_FTP_PORT)
@@ -122,23 +125,30 @@ Partial Module FunctionGlobal
                     ' Clearing the proxy makes the request go straight to the FTP server and not
                     ' through any default proxy.
                     request.Proxy = Nothing
+                    request.EnableSsl = isUseSSL
+                    request.UsePassive = isUsePassive
                     Dim response As System.Net.FtpWebResponse = DirectCast(request.GetResponse, System.Net.FtpWebResponse)
-                    Dim responseStream As System.IO.Stream = response.GetResponseStream
-                    ' FileMode.Create overwrites a local file of the same name.
-                    Dim fileStream As New System.IO.FileStream(strLocalPath + "\" + remoteFile, System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
-                    Dim buffer(2047) As Byte
-                    Dim read As Integer = 0
+                    Dim responseStream As System.IO.Stream = Nothing
+                    Dim fileStream As System.IO.FileStream = Nothing
+                    Try
+                        responseStream = response.GetResponseStream
+                        ' FileMode.Create overwrites a local file of the same name.
+                        fileStream = New System.IO.FileStream(strLocalPath + "\" + remoteFile, System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
+                        Dim buffer(2047) As Byte
+                        Dim read As Integer = 0
 
-                    ' Reads stop when Read returns 0. The last pass writes zero bytes.
-                    Do
-                        read = responseStream.Read(buffer, 0, buffer.Length)
-                        fileStream.Write(buffer, 0, read)
+                        ' Reads stop when Read returns 0. The last pass writes zero bytes.
+                        Do
+                            read = responseStream.Read(buffer, 0, buffer.Length)
+                            fileStream.Write(buffer, 0, read)
 
-                    Loop While (Not (read = 0))
-                    responseStream.Close()
-                    fileStream.Flush()
-                    fileStream.Close()
-                    response.Close()
+                        Loop While (Not (read = 0))
+                        fileStream.Flush()
+                    Finally
+                        If responseStream IsNot Nothing Then responseStream.Close()
+                        If fileStream IsNot Nothing Then fileStream.Close()
+                        response.Close()
+                    End Try
 
                     Return True
                 End If
