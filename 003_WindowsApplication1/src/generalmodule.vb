@@ -10,17 +10,17 @@ Imports Oracle.ManagedDataAccess.Client
 
 Partial Module generalmodule
 
-    Declare Function FindWindowEx Lib "user32" Alias "FindWindowExA" (ByVal hWnd1 As Long, ByVal hWnd2 As Long, ByVal lpsz1 As String, ByVal lpsz2 As String) As Long
+    Declare Function FindWindowEx Lib "user32" Alias "FindWindowExA" (ByVal hWnd1 As Integer, ByVal hWnd2 As Integer, ByVal lpsz1 As String, ByVal lpsz2 As String) As Integer
 
     Public Const LOCALE_SSHORTDATE As Int32 = &H1F
 
-    Declare Function GetSystemDefaultLCID Lib "kernel32" () As Long
-    Declare Function SetLocaleInfo Lib "kernel32" Alias "SetLocaleInfoA" (ByVal Locale As Long, ByVal LCType As Long, ByVal lpLCData As String) As Boolean
-    Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal Locale As Long, ByVal LCType As Long, ByVal lpLCData As String, ByVal cchData As Long) As Long
+    Declare Function GetSystemDefaultLCID Lib "kernel32" () As Integer
+    Declare Function SetLocaleInfo Lib "kernel32" Alias "SetLocaleInfoA" (ByVal Locale As Integer, ByVal LCType As Integer, ByVal lpLCData As String) As Boolean
+    Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal Locale As Integer, ByVal LCType As Integer, ByVal lpLCData As String, ByVal cchData As Integer) As Integer
 
-    Declare Function VerQueryValue Lib "Version.dll" Alias "VerQueryValueA" (ByVal pBlock As String, ByVal lpSubBlock As String, ByVal lplpBuffer As String, ByVal puLen As Long) As Long
-    Declare Function GetFileSize Lib "kernel32" (ByVal hFile As Long, ByVal lpFileSizeHigh As Long) As Long
-    Declare Function WinHelp Lib "user32" Alias "WinHelpA" (ByVal hwnd As Long, ByVal lpHelpFile As String, ByVal wCommand As Long, ByVal dwData As Long) As Long
+    Declare Function VerQueryValue Lib "Version.dll" Alias "VerQueryValueA" (ByVal pBlock As String, ByVal lpSubBlock As String, ByVal lplpBuffer As String, ByVal puLen As Integer) As Integer
+    Declare Function GetFileSize Lib "kernel32" (ByVal hFile As Integer, ByVal lpFileSizeHigh As Integer) As Integer
+    Declare Function WinHelp Lib "user32" Alias "WinHelpA" (ByVal hwnd As Integer, ByVal lpHelpFile As String, ByVal wCommand As Integer, ByVal dwData As Integer) As Integer
 
     Public gLoginType As LoginType = LoginType.HO
     Public gcIniCompanyCode As String = String.Empty
@@ -260,8 +260,8 @@ Partial Module generalmodule
     Public Const FILE_SHARE_READ = &H1
     Public Const OPEN_EXISTING = 3
     Public Const FILE_ATTRIBUTE_NORMAL = &H80
-    Public Declare Function CreateFile Lib "kernel32" Alias "CreateFileA" (ByVal lpFileName As String, ByVal dwDesiredAccess As Long, ByVal dwShareMode As Long, ByVal lpSecurityAttributes As String, ByVal dwCreationDisposition As Long, ByVal dwFlagsAndAttributes As Long, ByVal hTemplateFile As Long) As Long
-    Public Declare Function CloseHandle Lib "kernel32" (ByVal hObject As Long) As Long
+    Public Declare Function CreateFile Lib "kernel32" Alias "CreateFileA" (ByVal lpFileName As String, ByVal dwDesiredAccess As Integer, ByVal dwShareMode As Integer, ByVal lpSecurityAttributes As String, ByVal dwCreationDisposition As Integer, ByVal dwFlagsAndAttributes As Integer, ByVal hTemplateFile As Integer) As Integer
+    Public Declare Function CloseHandle Lib "kernel32" (ByVal hObject As Integer) As Integer
 
     Private Declare Function ProcessIdToSessionId Lib "kernel32" (ByVal dwProcessId As Long, ByRef pSessionId As Long) As Long
     Private Declare Function WTSEnumerateProcesses Lib "wtsapi32.dll" Alias "WTSEnumerateProcessesA" (ByVal hServer As Integer, ByVal Reserved As Integer, ByVal Version As Integer, ByRef ppProcessInfo As Integer, ByRef pCount As Integer) As Integer

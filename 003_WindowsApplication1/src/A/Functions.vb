@@ -42,22 +42,22 @@ Partial Module Functions
     ''' <summary>
     ''' Declare defaults to ANSI marshalling, which matches the A entry points.
     ''' </summary>
-    Public Declare Function FindWindowEx Lib "user32" Alias "FindWindowExA" (ByVal hWndParent As Long, ByVal hWndChildAfter As Long, ByVal lpszClass As String, ByVal lpszWindow As String) As Long
-    Public Declare Function GetSystemDefaultLCID Lib "kernel32" Alias "GetSystemDefaultLCID" () As Long
+    Public Declare Function FindWindowEx Lib "user32" Alias "FindWindowExA" (ByVal hWndParent As Integer, ByVal hWndChildAfter As Integer, ByVal lpszClass As String, ByVal lpszWindow As String) As Integer
+    Public Declare Function GetSystemDefaultLCID Lib "kernel32" Alias "GetSystemDefaultLCID" () As Integer
     ''' <summary>
     ''' This changes the current user's locale setting, so other programs see the new short date
     ''' format too.
     ''' </summary>
-    Public Declare Function SetLocaleInfo Lib "kernel32" Alias "SetLocaleInfoA" (ByVal locale As Long, ByVal lcType As Long, ByVal lcData As String) As Boolean
-    Public Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal locale As Long, ByVal lcType As Long, ByVal lcData As String, ByVal cchData As Long) As Long
-    Public Declare Function VerQueryValue Lib "Version.dll" Alias "VerQueryValueA" (ByVal pBlock As String, ByVal lpSubBlock As String, ByVal lplpBuffer As String, ByVal puLen As Long) As Long
-    Public Declare Function GetFileSize Lib "kernel32" Alias "GetFileSize" (ByVal hFile As Long, ByVal lpFileSizeHigh As Long) As Long
-    Public Declare Function WinHelp Lib "user32" Alias "WinHelpA" (ByVal hWndMain As Long, ByVal lpHelpFile As String, ByVal uCommand As Long, ByVal dwData As Long) As Long
+    Public Declare Function SetLocaleInfo Lib "kernel32" Alias "SetLocaleInfoA" (ByVal locale As Integer, ByVal lcType As Integer, ByVal lcData As String) As Boolean
+    Public Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal locale As Integer, ByVal lcType As Integer, ByVal lcData As String, ByVal cchData As Integer) As Integer
+    Public Declare Function VerQueryValue Lib "Version.dll" Alias "VerQueryValueA" (ByVal pBlock As String, ByVal lpSubBlock As String, ByVal lplpBuffer As String, ByVal puLen As Integer) As Integer
+    Public Declare Function GetFileSize Lib "kernel32" Alias "GetFileSize" (ByVal hFile As Integer, ByVal lpFileSizeHigh As Integer) As Integer
+    Public Declare Function WinHelp Lib "user32" Alias "WinHelpA" (ByVal hWndMain As Integer, ByVal lpHelpFile As String, ByVal uCommand As Integer, ByVal dwData As Integer) As Integer
     ''' <summary>
     ''' Each handle opened here must be released with CloseHandle.
     ''' </summary>
-    Public Declare Function CreateFile Lib "kernel32" Alias "CreateFileA" (ByVal lpFileName As String, ByVal dwDesiredAccess As Long, ByVal dwShareMode As Long, ByVal lpSecurityAttributes As String, ByVal dwCreationDisposition As Long, ByVal dwFlagsAndAttributes As Long, ByVal hTemplateFile As Long) As Long
-    Public Declare Function CloseHandle Lib "kernel32" Alias "CloseHandle" (ByVal hObject As Long) As Long
+    Public Declare Function CreateFile Lib "kernel32" Alias "CreateFileA" (ByVal lpFileName As String, ByVal dwDesiredAccess As Integer, ByVal dwShareMode As Integer, ByVal lpSecurityAttributes As String, ByVal dwCreationDisposition As Integer, ByVal dwFlagsAndAttributes As Integer, ByVal hTemplateFile As Integer) As Integer
+    Public Declare Function CloseHandle Lib "kernel32" Alias "CloseHandle" (ByVal hObject As Integer) As Integer
     Public Const FILE_ATTRIBUTE_NORMAL As Integer = 128
     Public Const EWX_POWEROFF As Integer = 8
     Public Const SYNCHRONIZE As Integer = &H100000
