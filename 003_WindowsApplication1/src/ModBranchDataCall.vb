@@ -38,7 +38,8 @@ Module ModBranchDataCall
             loLogindet.UserId = CommonCryptoEngine.Encrypt(pcUserID, "<ENCRYPTION_KEY>")
             loLogindet.Password = CommonCryptoEngine.Encrypt(pcUserPwd, "<ENCRYPTION_KEY>")
             ' The new client is stored shared, so a second connect replaces the client every later
-            ' branch call uses.
+            ' branch call uses; the replaced one is released first.
+            If ServiceEndpoint.CCMServiceClient IsNot Nothing Then ServiceEndpoint.CCMServiceClient.Abort()
             ServiceEndpoint.CCMServiceClient = (New ServiceEndpoint).CreateServiceClient(loLogindet, pcServiceUri)
             ' The service words a successful login in its own text; the login reads "99" as success.
             Branch_LD_Connect = ServiceEndpoint.CCMServiceClient.CCMLogin(pcErrorMessage)
@@ -75,13 +76,13 @@ Module ModBranchDataCall
     End Function
 
     Friend Function Branch_LD_Execute(p_SQL As String) As String
-        CheckCommunicationStatus()
+        If Not CheckCommunicationStatus() Then Return Nothing
         ' The service decrypts the SQL it receives.
         Return ServiceEndpoint.CCMServiceClient.ExecuteQuery(CommonCryptoEngine.EncryptSql(p_SQL), BranchConnString)
     End Function
 
     Friend Function Branch_LD_Scalar(p_SQL As String) As String
-        CheckCommunicationStatus()
+        If Not CheckCommunicationStatus() Then Return Nothing
         Return ServiceEndpoint.CCMServiceClient.ExecuteScalar(p_SQL, BranchConnString)
     End Function
 
@@ -101,7 +102,7 @@ Module ModBranchDataCall
         Dim loZipFileDetail As CCMService.Entity.ZipFileDetail
         Dim loZipFileOpClient As ZipFileOperation_Client
         Dim ldtTemp As DataTable
-        CheckCommunicationStatus()
+        If Not CheckCommunicationStatus() Then Return Nothing
         ' On this path the SQL is encrypted before it is written to the log.
         If ConfigurationManager.AppSettings("WriteLog") = "Y" Then WriteLog(LogCategory.SQL, CryptingEngine.Encrypt(p_SQL))
         loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataTable(CommonCryptoEngine.EncryptSql(p_SQL), p_Errormessage)
@@ -132,7 +133,7 @@ Module ModBranchDataCall
         Dim loZipFileDetail As CCMService.Entity.ZipFileDetail
         Dim loZipFileOpClient As ZipFileOperation_Client
         Dim ldsTempDs As Data.DataSet
-        CheckCommunicationStatus()
+        If Not CheckCommunicationStatus() Then Return Nothing
         loZipFileDetail = ServiceEndpoint.CCMServiceClient.GetDataSet(EncryptedQueries(p_Records), p_Errormessage, BranchConnString)
         ' The service words a full result in its own text; this module reads "99" as success.
         If p_Errormessage = "Please refer to the dataset holding the data" Then p_Errormessage = "99"
@@ -172,7 +173,7 @@ Module ModBranchDataCall
             Dim ldsRows As DataSet = Branch_LD_ExecProcedureTemp(p_SPName, p_Parameter, p_CalledFrom, New ArrayList, "")
             Return If(ldsRows Is Nothing OrElse ldsRows.Tables.Count = 0, Nothing, ldsRows.Tables(0))
         End If
-        CheckCommunicationStatus()
+        If Not CheckCommunicationStatus() Then Return Nothing
         Return ServiceEndpoint.CCMServiceClient.ExecuteProcedure(p_SPName, ServiceParameters(p_Parameter), p_CalledFrom, BranchConnString)
     End Function
 
@@ -197,7 +198,7 @@ Module ModBranchDataCall
         Dim ldsTemp As DataSet = Nothing
         Dim loZipFileOpClient As ZipFileOperation_Client
 
-        CheckCommunicationStatus()
+        If Not CheckCommunicationStatus() Then Return Nothing
         loZipFileDetail = ServiceEndpoint.CCMServiceClient.ExecuteProcedureTemp(p_SPName, ServiceParameters(p_Parameter), p_CalledFrom, EncryptedQueries(pTempTables), pcErrMessage, BranchConnString)
 
         ' Codes 99, 97, 96 and 95 all carry a result to unpack, as does the OK of the service's status and any answer to a
@@ -221,8 +222,8 @@ Module ModBranchDataCall
     End Function
 
     ''' <summary>
-    ''' When the channel is not open, this shows a message and returns False. The callers in this
-    ''' module go on with the service call either way.
+    ''' When the channel is not open, this shows a message and returns False, and the callers in
+    ''' this module then return Nothing without calling the service.
     ''' </summary>
     Private Function CheckCommunicationStatus() As Boolean
 

@@ -20,6 +20,7 @@ Module GlobalClass
             UserLogin.Password = password
             ' The new proxy replaces the shared one, so a second Login drops the previous
             ' session's proxy for every caller.
+            Release_Proxy(Class_Client.DataProxy)
             Class_Client.DataProxy = New Class_Client().CreateDataProxy(UserLogin, endpoint)
             Return Class_Client.DataProxy.CCMLogin(message)
         Catch ex As Exception
@@ -32,22 +33,24 @@ Module GlobalClass
     End Function
     Friend Function Test_DP_Connect(ByVal userId As String, ByVal password As String, ByVal dataString As String, ByRef message As String) As Boolean
         Dim loginDetail As CCMService.Entity.LoginDetails = Nothing
+        Dim DPDataProxy As WindowsApplication1.DataProxy.DataServiceClient = Nothing
         Try
             loginDetail = New CCMService.Entity.LoginDetails
             loginDetail.UserId = userId
             loginDetail.Password = password
             loginDetail.DataString = dataString
-            Dim DPDataProxy As WindowsApplication1.DataProxy.DataServiceClient
             ' This proxy is local and carries a data string and no endpoint, so testing a
             ' connection never replaces the shared DataProxy used by the rest of the module.
             DPDataProxy = New Class_Client().CreateDataProxy(loginDetail, Nothing)
             Return DPDataProxy.TestDPConnect(message)
         Finally
+            Release_Proxy(DPDataProxy)
             loginDetail = Nothing
         End Try
     End Function
     Friend Function Execute_Query(ByVal query As String) As String
         Dim isConnected As Boolean = Check_Connection()
+        If Not isConnected Then Return Nothing
         Dim connectionString As String = String.Empty
         ' The connection string is built from resource fragments around the app name, the database
         ' name and the first element of ConnectionParts, so ConnectionParts must hold at least one
@@ -58,6 +61,7 @@ Module GlobalClass
     End Function
     Friend Function Execute_Query_Async(query As String) As String
         Dim isConnected As Boolean = Check_Connection()
+        If Not isConnected Then Return Nothing
         Dim connectionString As String = String.Empty
         connectionString = My.Resources.CONN_DATA_SOURCE & ModGlobal.AppName & My.Resources.CONN_CCMDATA & ModGlobal.DatabaseName
         connectionString = connectionString & My.Resources.CONN_USER & ModGlobal.ConnectionParts(0) & My.Resources.CONN_FIELED_END
@@ -65,6 +69,7 @@ Module GlobalClass
     End Function
     Friend Function Execute_Scalar(ByVal query As String) As String
         Dim isConnected As Boolean = Check_Connection()
+        If Not isConnected Then Return Nothing
         Dim connectionString As String = String.Empty
         connectionString = My.Resources.CONN_DATA_SOURCE & ModGlobal.AppName & My.Resources.CONN_CCMDATA & ModGlobal.DatabaseName
         connectionString = connectionString & My.Resources.CONN_USER & ModGlobal.ConnectionParts(0) & My.Resources.CONN_FIELED_END
@@ -76,14 +81,16 @@ Module GlobalClass
         connectionString = My.Resources.CONN_DATA_SOURCE & ModGlobal.AppName & My.Resources.CONN_CCMDATA & ModGlobal.DatabaseName
         connectionString = connectionString & My.Resources.CONN_USER & ModGlobal.ConnectionParts(0) & My.Resources.CONN_FIELED_END
         connection = New Oracle.ManagedDataAccess.Client.OracleConnection(connectionString)
+        Dim command As Oracle.ManagedDataAccess.Client.OracleCommand = Nothing
+        Dim transaction As Oracle.ManagedDataAccess.Client.OracleTransaction = Nothing
+        Try
         connection.Open()
 
         Dim fileText As String = String.Empty
         ' The whole file is read as text and bound as Char, not as binary.
         fileText = System.IO.File.ReadAllText(filePath)
 
-        Dim command As Oracle.ManagedDataAccess.Client.OracleCommand = connection.CreateCommand
-        Dim transaction As Oracle.ManagedDataAccess.Client.OracleTransaction
+        command = connection.CreateCommand
         transaction = connection.BeginTransaction
 
         Dim values As New List(Of String)
@@ -127,10 +134,16 @@ Module GlobalClass
         transaction.Dispose()
         transaction = Nothing
         Return result
+        Finally
+            If transaction IsNot Nothing Then transaction.Dispose()
+            If command IsNot Nothing Then command.Dispose()
+            connection.Dispose()
+        End Try
     End Function
     Friend Function Get_Data_Table(ByVal query As String, ByRef message As String) As DataTable
         Try
             Dim isConnected As Boolean = Check_Connection()
+            If Not isConnected Then Return Nothing
             ' Under Option Compare Text the setting is matched to VALUE_TRUE without regard to
             ' case. This method logs the query as plain text; the other reading methods log it
             ' encrypted.
@@ -164,6 +177,7 @@ Module GlobalClass
     End Function
     Friend Function Get_Data_Table_Async(ByVal query As String, ByRef message As String) As DataTable
         Dim isConnected As Boolean = Check_Connection()
+        If Not isConnected Then Return Nothing
         If System.Configuration.ConfigurationManager.AppSettings(My.Resources.WRITE_LOG) = My.Resources.VALUE_TRUE Then
             Logger.WriteLog(LogCategory.Information, CryptingEngine.Encrypt(query))
         End If
@@ -187,7 +201,7 @@ Module GlobalClass
         End If
     End Function
     Friend Function Get_Direct_Data_Table(ByVal query As String, ByVal firstValue As String, ByVal secondValue As String, ByVal thirdValue As String, ByRef message As String) As DataTable
-        Check_Connection()
+        If Not Check_Connection() Then Return Nothing
         If System.Configuration.ConfigurationManager.AppSettings(My.Resources.WRITE_LOG) = My.Resources.VALUE_TRUE Then
             Logger.WriteLog(LogCategory.Information, CryptingEngine.Encrypt(query))
         End If
@@ -212,6 +226,7 @@ Module GlobalClass
     End Function
     Friend Function Get_Data_Set(ByVal queries As ArrayList, ByRef message As String) As DataSet
         Dim isConnected As Boolean = Check_Connection()
+        If Not isConnected Then Return Nothing
         Dim connectionString As String = String.Empty
         connectionString = My.Resources.CONN_DATA_SOURCE & ModGlobal.AppName & My.Resources.CONN_CCMDATA & ModGlobal.DatabaseName
         connectionString = connectionString & My.Resources.CONN_USER & ModGlobal.ConnectionParts(0) & My.Resources.CONN_FIELED_END
@@ -234,6 +249,7 @@ Module GlobalClass
     End Function
     Friend Function Execute_Procedure(ByVal procedureName As String, ByVal parameters As ArrayList, ByVal timeout As Long) As String
         Dim isConnected As Boolean = Check_Connection()
+        If Not isConnected Then Return Nothing
         Dim connectionString As String = String.Empty
         connectionString = My.Resources.CONN_DATA_SOURCE & ModGlobal.AppName & My.Resources.CONN_CCMDATA & ModGlobal.DatabaseName
         connectionString = connectionString & My.Resources.CONN_USER & ModGlobal.ConnectionParts(0) & My.Resources.CONN_FIELED_END
@@ -241,6 +257,7 @@ Module GlobalClass
     End Function
     Friend Function Execute_Procedure_Async(ByVal procedureName As String, ByVal parameters As ArrayList, ByVal timeout As Long) As String
         Dim isConnected As Boolean = Check_Connection()
+        If Not isConnected Then Return Nothing
         Dim connectionString As String = String.Empty
         connectionString = My.Resources.CONN_DATA_SOURCE & ModGlobal.AppName & My.Resources.CONN_CCMDATA & ModGlobal.DatabaseName
         connectionString = connectionString & My.Resources.CONN_USER & ModGlobal.ConnectionParts(0) & My.Resources.CONN_FIELED_END
@@ -248,7 +265,7 @@ Module GlobalClass
     End Function
     Friend Function Execute_Procedure_Temp(ByVal procedureName As String, ByVal parameters As ArrayList, ByVal timeout As Long, ByVal outputParameters As ArrayList, ByRef message As String) As DataSet
         Try
-            Check_Connection()
+            If Not Check_Connection() Then Return Nothing
             Dim connectionString As String = String.Empty
             connectionString = My.Resources.CONN_DATA_SOURCE & ModGlobal.AppName & My.Resources.CONN_CCMDATA & ModGlobal.DatabaseName
             connectionString = connectionString & My.Resources.CONN_USER & ModGlobal.ConnectionParts(0) & My.Resources.CONN_FIELED_END
@@ -271,6 +288,7 @@ Module GlobalClass
     End Function
     Friend Function Execute_Procedure_Temp_Async(ByVal procedureName As String, ByVal parameters As ArrayList, ByVal timeout As Long, ByVal outputParameters As ArrayList, ByRef message As String) As DataSet
         Dim isConnected As Boolean = Check_Connection()
+        If Not isConnected Then Return Nothing
         Dim connectionString As String = String.Empty
         connectionString = My.Resources.CONN_DATA_SOURCE & ModGlobal.AppName & My.Resources.CONN_CCMDATA & ModGlobal.DatabaseName
         connectionString = connectionString & My.Resources.CONN_USER & ModGlobal.ConnectionParts(0) & My.Resources.CONN_FIELED_END
@@ -299,5 +317,13 @@ Module GlobalClass
         End If
         Return True
     End Function
+    Private Sub Release_Proxy(ByVal proxy As ServiceModel.ICommunicationObject)
+        If proxy Is Nothing Then Return
+        Try
+            If proxy.State = ServiceModel.CommunicationState.Opened Then proxy.Close() Else proxy.Abort()
+        Catch ex As Exception
+            proxy.Abort()
+        End Try
+    End Sub
 End Module
 End Namespace
