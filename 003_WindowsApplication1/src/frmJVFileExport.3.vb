@@ -83,6 +83,10 @@ Partial Public Class frmJVFileExport
                 End Using
 
                 boolFTP = True
+            Catch ex As WebException When TryCast(ex.Response, FtpWebResponse) Is Nothing
+                Call gf_UpdateErrorList(ex, Nothing)
+                boolFTP = False
+
             Catch ex As WebException
 
                 ' The server's status description becomes the message of a wrapping exception, so

@@ -128,6 +128,11 @@ Partial Module Module1
                 ftpResponse.Close()
             Catch ex As WebException
 
+                If TryCast(ex.Response, FtpWebResponse) Is Nothing Then
+                    PurgeStack(ex, Nothing)
+                    Return Nothing
+                End If
+
                 Dim ftpStatus As FtpStatusCode = TryCast(ex.Response, FtpWebResponse).StatusCode
 
                 Dim description As String = TryCast(ex.Response, FtpWebResponse).StatusDescription.ToString
@@ -205,7 +210,7 @@ Partial Module Module1
                 Dim _P As String = sFile & clsExpertMessage.GenitorCCMFile
                 Dim _B As Boolean = GeneraFichero(_O, _P)
 
-                Dim _client As New WebClient
+                Using _client As New WebClient
 
                 Dim sFTPs = CryptingEngine.Encrypt(cFTP_Global)
                 Dim sFTPports = CryptingEngine.Encrypt(cFTPPort_Global)
@@ -227,7 +232,7 @@ Partial Module Module1
                 ' uploaded is the generated sFile plus the GenitorCCMFile suffix, not sFile
                 ' itself.
                 _client.UploadFile(cUrlWebServiceFTP.ToUpper.Replace("?WSDL", "") + cFTPFulls, Path.Combine(New String() {sFile + clsExpertMessage.GenitorCCMFile}))
-                _client.Dispose()
+                End Using
 
                 Return True
             End If
@@ -238,9 +243,9 @@ Partial Module Module1
                 Return MoveFileFTP(sFile, Trim(fichero.Name), CInt(Val(portFTP.Trim())), cFTPFull, userid, cFTPPassword, EncryptableString._FTP_Files_Dir, cFTPRemoteDirFull)
             Else
 
-                ' This tests the global port, not iFTPPort. An empty or "0" setting leaves the
+                ' This tests the resolved port. A port of "0" leaves the
                 ' port out, so FtpWebRequest uses its default.
-                If cFTPPort_Global.Trim() = "" Or cFTPPort_Global = "0" Then
+                If portFTP.Trim() = "" Or portFTP = "0" Then
 
                     If irutaFTP IsNot Nothing Then
                         cmdText = IIf(cFTPFull.ToUpper.Contains("FTP://"), String.Format("{0}/{1}/{2}", cFTPFull, cFTPRemoteDirFull, fichero.Name), String.Format("ftp://{0}/{1}/{2}", cFTPFull, cFTPRemoteDirFull, fichero.Name))
