@@ -117,7 +117,7 @@ Partial Module Module1
         s &= "<font Name=""UVnTime,Bold"" Size=""13"">" & Trim(tinhtrangchuky.Value) & "</font>"
         ' When dienghinha contains "<br", its text starts on a new line without the bold font.
         ' Otherwise it is set in the same bold font as the name.
-        If InStr(dienghinha, "<br") > 0 Then
+        If InStr(dienghinha.Text, "<br") > 0 Then
             s &= "<br />" & dienghinha.Text & ""
         Else
             s &= "<font Name=""UVnTime,Bold"" Size=""13"">" & dienghinha.Text & "</font>"
@@ -159,7 +159,7 @@ Partial Module Module1
     Public Function KiemTraChuKyCanBo(ByVal iThutu As Integer) As Boolean ' kiem tra xem can bo ky co can hien chu ky hay k
         Dim bkq As Boolean = True
         Dim strWhere As String = ""
-        Dim strSQL As String = "Select * from Hdtu_nguoiduyet x inner join giaodichtu giaodich_id y  "
+        Dim strSQL As String = "Select * from Hdtu_nguoiduyet x inner join giaodichtu y on x.giaodich_id = y.giaodich_id "
         Dim dt As New DataTable
         strSQL += "where (tinhtrang = True or tu_choinhan = True) "
         strSQL = strSQL & "and x.giaodich_id=" & iThutu
@@ -184,9 +184,10 @@ Partial Module Module1
     End Function
     Public Sub GhepTrangPdf(ByVal duongdan As String, ByRef doc As iTextSharp.text.Document _
                     , ByRef writer As PdfWriter, Optional ByRef danhSachTrang As String = "")
+        Dim reader As PdfReader = Nothing
         Try
             Dim zcontent As PdfContentByte = writer.DirectContent
-            Dim reader As New PdfReader(duongdan)
+            reader = New PdfReader(duongdan)
             ' trang is incremented before use, so the loop covers pages 1 through NumberOfPages.
             ' For a 3-page file, soTrang is 2 and pages 1, 2 and 3 are copied.
             Dim soTrang As Integer = reader.NumberOfPages - 1
@@ -227,12 +228,14 @@ Partial Module Module1
             ' Errors are logged and swallowed, so doc may keep only the pages added before the
             ' failure.
             GhiLog(ex, Nothing)
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 #End Region
 
 #End Region
     Function LayLastModified(ByVal link As String) As DateTime
+        Dim response As System.Net.WebResponse = Nothing
         Try
 
             Dim urlAddress As String = link
@@ -242,7 +245,7 @@ Partial Module Module1
             request.Method = "HEAD"
 
 
-            Dim response As System.Net.WebResponse = request.GetResponse()
+            response = request.GetResponse()
             Dim contentLength As String = response.Headers.Get("Last-Modified")
             Dim lastModified As DateTime
 
@@ -266,6 +269,8 @@ Partial Module Module1
 
             GhiLog(ex, Nothing)
 
+        Finally
+            If response IsNot Nothing Then response.Close()
         End Try
     End Function
 
