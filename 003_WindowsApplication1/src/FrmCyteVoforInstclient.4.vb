@@ -108,7 +108,7 @@ Partial Public Class FrmCyteVoforInstclient
             ' report.
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "line \d*", RegexOptions.None, TimeSpan.FromSeconds(1)) = True Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line \d*", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    linenumber = CInt(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line \d*", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    linenumber = Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line \d*", RegexOptions.None, TimeSpan.FromSeconds(1)).Value.Substring(5))
                 End If
             End If
             Dim msg As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error at : " + ex.Message + vbCrLf + ", while Running " + System.Reflection.MethodBase.GetCurrentMethod().Name + vbCrLf + ", the line number is: " + CStr(linenumber), "System Alert")

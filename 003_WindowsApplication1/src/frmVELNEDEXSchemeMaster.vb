@@ -482,7 +482,7 @@ Public Class frmVELNEDEXSchemeMaster
             ' Each regex call has a one-second timeout, so a long stack trace cannot stall this
             ' error handler.
             If Regex.IsMatch(e1.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)) = True Then
-                If Val(Regex.Match(e1.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then lcErrorLine = e1.StackTrace.Substring(Regex.Match(e1.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                If Val(Regex.Match(e1.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then lcErrorLine = Val(Regex.Match(e1.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Value.Substring(5))
             End If
             Dim w = XtraMessageBox.Show(Me, "An exception of type " & e1.Message & " occured in " & System.Reflection.MethodBase.GetCurrentMethod().Name & " Error Line No. " & lcErrorLine, CErrorTitle)
 

@@ -63,18 +63,24 @@ Namespace Global.A
 
                 Dim result As SearchResult
                 For Each result In oResults
+                    Using de As DirectoryEntry = result.GetDirectoryEntry()
                     ' Under VB comparison a Nothing value equals "", so entries with no
                     ' sAMAccountName are skipped as well as those with an empty one.
-                    If Not (result.GetDirectoryEntry().Properties("sAMAccountName").Value = "") Then
+                    If Not (de.Properties("sAMAccountName").Value = "") Then
 
                         ' Hashtable.Add throws when a Name is already present, so a second entry
                         ' with the same Name ends the loop through the catch.
-                        allUsers.Add(result.GetDirectoryEntry().Properties("Name").Value, result.GetDirectoryEntry().Properties("sAMAccountName").Value)
+                        allUsers.Add(de.Properties("Name").Value, de.Properties("sAMAccountName").Value)
                     End If
+                    End Using
                 Next
             Catch ex As Exception
                 Dim r As DialogResult = XtraMessageBox.Show("Error while reading from AD: " & ex.Message)
                 Return allUsers
+            Finally
+                If oResults IsNot Nothing Then oResults.Dispose()
+                oSearcher.Dispose()
+                oRoot.Dispose()
             End Try
             Return allUsers
         End Function
@@ -191,7 +197,7 @@ Namespace Global.A
                 ' has a one-second timeout.
                 If Regex.IsMatch(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)) Then 'Case Sensitive
                     If Val(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                        LogId = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                        LogId = Val(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Value.Substring(5))
                     End If
                 End If
                 ErrorLogger.LogError(LogId, ex.Message, "", "", LoginUserName, Nothing)
@@ -247,7 +253,7 @@ Namespace Global.A
 
                 If Regex.IsMatch(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)) Then 'Case Sensitive
                     If Val(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                        LogId = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                        LogId = Val(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Value.Substring(5))
                     End If
                 End If
                 ErrorLogger.LogError(LogId, ex.Message, "", "", LoginUserName, Nothing)
@@ -291,7 +297,7 @@ Namespace Global.A
 
                 If Regex.IsMatch(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)) Then 'Case Sensitive
                     If Val(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                        LogId = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                        LogId = Val(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Value.Substring(5))
                     End If
                 End If
                 ErrorLogger.LogError(LogId, ex.Message, "", "", LoginUserName, Nothing)
@@ -326,7 +332,7 @@ Namespace Global.A
 
                 If Regex.IsMatch(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)) Then 'Case Sensitive
                     If Val(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                        LogId = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                        LogId = Val(Regex.Match(ex.StackTrace, "line \d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Value.Substring(5))
                     End If
                 End If
                 ErrorLogger.LogError(LogId, ex.Message, "", "", LoginUserName, Nothing)
@@ -334,14 +340,14 @@ Namespace Global.A
         End Sub
 
         ''' <summary>
-        ''' Returns True without any check when PODate's culture-formatted text matches one of the
-        ''' listed empty forms. DELDate and Message are used only for "MYPODETAILS". Any type other
+        ''' Returns True without any check when PODate is the default date or 1/1/1900.
+        ''' DELDate and Message are used only for "MYPODETAILS". Any type other
         ''' than the two listed also returns True.
         ''' </summary>
         Public Function DateValidation(ByRef type As String, ByRef PODate As DateTime, ByRef DELDate As DateTime, Optional ByVal Message As String = "") As Boolean
 
             Dim flagvalue As Boolean = True
-            If PODate.ToString.Trim = "" Or PODate.ToString = "12:00:00 AM" Or PODate.ToString = "1/1/1900" Then
+            If PODate.ToString.Trim = "" Or PODate = DateTime.MinValue Or PODate = New DateTime(1900, 1, 1) Then
                 Return flagvalue
             Else
 
