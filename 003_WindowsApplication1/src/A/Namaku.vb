@@ -13,6 +13,7 @@ Imports DevExpress.XtraEditors
 Imports System.ServiceModel.Syndication
 Imports DevExpress.XtraPrinting
 Imports System.Reflection
+Imports System.Runtime.InteropServices
 Imports Excel = Microsoft.Office.Interop.Excel
 Namespace Global.A
 Partial Module Namaku
@@ -23,6 +24,7 @@ Partial Module Namaku
     ''' other name keeps the caller's value.
     ''' </summary>
     Sub ExportDataToExcel(ByVal SubReportFileName As String, ByVal sReportName As String, ByVal iColumnCount As Integer, ByVal sTitleReport As String)
+        Dim xlsApp As Excel.Application = Nothing
         Try
             Cursor.Current = Cursors.WaitCursor
 
@@ -34,7 +36,7 @@ Partial Module Namaku
             Dim extension As String = Path.GetExtension(SubReportFileName)
 
             Dim vWaktuTeks As String = ""
-            Dim xlsApp As New Excel.Application
+            xlsApp = New Excel.Application
             Dim xlsBook As Excel.Workbook
             Dim xlsSheet As New Excel.Worksheet
             Dim xlsSheet2 As New Excel.Worksheet
@@ -136,10 +138,18 @@ Partial Module Namaku
             Dim buline As Integer
             If Regex.IsMatch(ex.StackTrace, "Exe.js:", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, "Exe.js:", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    buline = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "Exe.js:", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    Integer.TryParse(Regex.Match(ex.StackTrace, "Exe.js:(\d+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value, buline)
                 End If
             End If
             Class_Error.JKERROR(buline, ex.Message, "Table Order", "ExportDataToExcel", PesanError, Nothing)
+            If xlsApp IsNot Nothing Then
+                Try
+                    xlsApp.DisplayAlerts = False
+                    xlsApp.Quit()
+                    Marshal.ReleaseComObject(xlsApp)
+                Catch
+                End Try
+            End If
         End Try
     End Sub
 End Module
