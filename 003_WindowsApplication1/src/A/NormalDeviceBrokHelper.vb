@@ -109,7 +109,7 @@ Friend Class NormalDeviceBrokHelper
                 ' Part 0 and part 1 of the returned text become the arguments to FindIndex.
                 Dim str As String() = Split(.pcBrowRetString, GlobalVars.BrowseSeparator)
 
-                If str.Count > 0 Then
+                If str.Count > 1 Then
                     Dim scre As String = GlobalVars.FindPrefix & str(1) & GlobalVars.FindSuffix
                     mOwner.FindIndex(scre, str(0), True, False)
 
