@@ -100,7 +100,7 @@ Namespace Global.A
                             ' each later entry.
                             lstCurPunch += (String.Format("{0}" & vbNewLine & "{1}", "", ""))
                         End If
-                        lstCurPunch += (String.Format("{0} -{1}{2}", dr(0).Item(cstrColumn_StagesID), "", dr(Item).Item(cstrColumn_StagesDateStamp)))
+                        lstCurPunch += (String.Format("{0} -{1}{2}", dr(Item).Item(cstrColumn_StagesID), "", dr(Item).Item(cstrColumn_StagesDateStamp)))
 
                     Next
                     wstbPCR.lblPunchReq.Text = IIf(String.IsNullOrEmpty(lstCurPunch), "---", lstCurPunch)
@@ -223,13 +223,16 @@ Namespace Global.A
         End Function
 
         Private Function GetStageQuery(Optional ByVal iStageNo As Int32 = -1) As String
-            ' The inner MAX is grouped over the whole table, so a row is kept only when it has the
-            ' highest REC_ID for its stage name and dispatch reference across all requests.
+            ' The inner MAX is grouped over this request's rows, so a row is kept only when it has the
+            ' highest REC_ID for its stage name and dispatch reference within this request.
             Dim strSQL As String = "SELECT * FROM T00705_STAGES_MOVEMENT " _
                     & " WHERE F00705_PCR_NO = " & FrmDalvezoPCR.CurrentTransNumber _
                     & " AND F00705_REQ_NO = " & FrmDalvezoPCR.CurrentPCRRequestNo _
                     & " AND F00705_CLIENT_NO = " & FrmDalvezoPCR.CurrentCommonClientNumber _
                     & " AND F00705_REC_ID IN (SELECT MAX(F00705_REC_ID) FROM T00705_STAGES_MOVEMENT A00705 " _
+                    & " WHERE A00705.F00705_PCR_NO = T00705_STAGES_MOVEMENT.F00705_PCR_NO" _
+                    & " AND A00705.F00705_REQ_NO = T00705_STAGES_MOVEMENT.F00705_REQ_NO" _
+                    & " AND A00705.F00705_CLIENT_NO = T00705_STAGES_MOVEMENT.F00705_CLIENT_NO" _
                     & " GROUP BY F00705_STAGE_NAME,F00705_DSPT_REF_NO) "
 
             If (GlobalFunctions.DataProvider = CSM_NEW) Then
