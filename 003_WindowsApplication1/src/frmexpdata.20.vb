@@ -87,7 +87,7 @@ Partial Public Class frmexpdata
 
             Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
 
-            Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Ssl3 Or System.Net.SecurityProtocolType.Tls Or System.Net.SecurityProtocolType.Tls11 Or System.Net.SecurityProtocolType.Tls12
+            Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls Or System.Net.SecurityProtocolType.Tls11 Or System.Net.SecurityProtocolType.Tls12
             Net.ServicePointManager.Expect100Continue = True
 
             If msg = getMsg(1928519) Then

@@ -65,7 +65,7 @@ Class ServiceClientFactory
             If ServiceUrl.Contains(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131340)) Then
                 Logger.WriteLog(LogCategory.Verbose, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131353))
                 System.Net.ServicePointManager.SecurityProtocol = _
-                    Net.SecurityProtocolType.Ssl3 Or Net.SecurityProtocolType.Tls Or Net.SecurityProtocolType.Tls11 Or _
+                    Net.SecurityProtocolType.Tls Or Net.SecurityProtocolType.Tls11 Or _
                     Net.SecurityProtocolType.Tls12
                 System.Net.ServicePointManager.ServerCertificateValidationCallback = _
                     New System.Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateServerCertificate)
@@ -79,6 +79,7 @@ Class ServiceClientFactory
             Return DataClient
 
         Catch ex As Exception
+            c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Nothing)
             Return Nothing
         End Try
 
@@ -115,7 +116,7 @@ Class ServiceClientFactory
             If ServiceUrl.Contains(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131340)) Then
                 Logger.WriteLog(LogCategory.Verbose, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131353))
                 System.Net.ServicePointManager.SecurityProtocol = _
-                    Net.SecurityProtocolType.Ssl3 Or Net.SecurityProtocolType.Tls Or Net.SecurityProtocolType.Tls11 Or _
+                    Net.SecurityProtocolType.Tls Or Net.SecurityProtocolType.Tls11 Or _
                     Net.SecurityProtocolType.Tls12
                 System.Net.ServicePointManager.ServerCertificateValidationCallback = _
                     New System.Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateServerCertificate)
@@ -137,15 +138,15 @@ Class ServiceClientFactory
         End If
     End Function
     Private Function BuildFirstServiceUrl() As String
-        Return IIf(String.IsNullOrEmpty(ServiceUrl), GetAppSetting(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131431)),
+        Return If(String.IsNullOrEmpty(ServiceUrl) OrElse ServiceUrl.LastIndexOf(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(63866)) < 0, GetAppSetting(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131431)),
                                  ServiceUrl.Substring(0, ServiceUrl.LastIndexOf(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(63866))) & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131452))
     End Function
     Private Function BuildSecondServiceUrl() As String
-        Return IIf(String.IsNullOrEmpty(ServiceUrl), GetAppSetting(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131431)),
+        Return If(String.IsNullOrEmpty(ServiceUrl) OrElse ServiceUrl.LastIndexOf(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(63866)) < 0, GetAppSetting(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131431)),
                                  ServiceUrl.Substring(0, ServiceUrl.LastIndexOf(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(63866))) & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131477))
     End Function
     Private Function BuildThirdServiceUrl() As String
-        Return IIf(String.IsNullOrEmpty(ServiceUrl), GetAppSetting(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131431)),
+        Return If(String.IsNullOrEmpty(ServiceUrl) OrElse ServiceUrl.LastIndexOf(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(63866)) < 0, GetAppSetting(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131431)),
                                  ServiceUrl.Substring(0, ServiceUrl.LastIndexOf(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(63866))) & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(131514))
     End Function
 
