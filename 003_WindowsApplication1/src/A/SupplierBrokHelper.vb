@@ -32,14 +32,14 @@ Friend Class SupplierBrokHelper
     End Function
     ''' <summary>
     ''' Option Compare Text makes these comparisons case-insensitive. An empty CurrentLanguage
-    ''' yields firstText. If no branch matches, the result stays Nothing.
+    ''' yields firstText. Any other setting yields secondText.
     ''' </summary>
     Public Function SelectByLanguage(ByVal firstText As Object, ByVal secondText As Object) As Object
         Dim result As Object
         If (LanguageSettings.CurrentLanguage = "") Or _
                 (LanguageSettings.CurrentLanguage = "تعديل") Then
             result = firstText
-        ElseIf LanguageSettings.CurrentLanguage = "تعديل" Then
+        Else
             result = secondText
         End If
         Return result
@@ -79,7 +79,7 @@ Friend Class SupplierBrokHelper
         FillDNQuery = SelectByLanguage("Select id,FirmName from dbo.FirmName Where FirmType = 1 order by FirmName ", _
                                        "Select id,FirmName from dbo.FirmName Where FirmType = 1 order by FirmName ")
         ' UNION drops rows that are duplicated between FirmType 1 and FirmType 3.
-        FillDNQuery = FillDNQuery & SelectByLanguage(" select id,FirmName from (Select id,FirmName from dbo.FirmName Where FirmType = 1 " + _
+        FillDNQuery = SelectByLanguage(" select id,FirmName from (Select id,FirmName from dbo.FirmName Where FirmType = 1 " + _
             "union " + _
         "select id,FirmName from dbo.FirmName where FirmType in (3) ) as t order by FirmName ", _
                                                      "select id,FirmName from (Select id,FirmName from dbo.FirmName Where FirmType = 1 " + _
