@@ -45,10 +45,9 @@ Partial Friend Class c34fd5edbe766c9c6111e88ea6b0893d9
                 ' With no title given, the calling form's caption is used as the title.
                 frm.c4eba75ef880ac5c73971df0e88ed1198 = IIf(c1e60c3d74eb0b0f721a56972d790977c Is Nothing, c981207a1ec8ff3046996c1424aba3bbf.Text, c1e60c3d74eb0b0f721a56972d790977c)
                 frm.cb4da220df974b8df60606ae6a473bf82 = frm.cd25d9f77c191425ee4ce38d7fe01f499(frm.c4eba75ef880ac5c73971df0e88ed1198, c09131abd507dbf2fabf1fb6b9107493e)
-                ' A caller's temp name is only matched when its timestamp equals the current
-                ' second. It is then kept as given, and only then is it saved when the preview is
-                ' skipped.
-                If c09131abd507dbf2fabf1fb6b9107493e = ("TempExcel_" & Now.ToString("ddMMyyyyHHmmss") & ".xlsx") Then
+                ' A caller's temp name is matched by its pattern with a 14-digit timestamp. It is
+                ' then kept as given, and only then is it saved when the preview is skipped.
+                If c09131abd507dbf2fabf1fb6b9107493e Like "TempExcel_##############.xlsx" Then
                     frm.cb4da220df974b8df60606ae6a473bf82 = c09131abd507dbf2fabf1fb6b9107493e
                 Else
                     frm.cb4da220df974b8df60606ae6a473bf82 = frm.cd25d9f77c191425ee4ce38d7fe01f499(frm.c4eba75ef880ac5c73971df0e88ed1198, c09131abd507dbf2fabf1fb6b9107493e)
@@ -67,7 +66,7 @@ Partial Friend Class c34fd5edbe766c9c6111e88ea6b0893d9
 
                 ' Without the preview, nothing is saved unless the name matched the temp pattern
                 ' above.
-                If ce6ce9a4ce205bfad44aaef4d2d2ca13b = False Then frm.ShowDialog() Else If c09131abd507dbf2fabf1fb6b9107493e = ("TempExcel_" & Now.ToString("ddMMyyyyHHmmss") & ".xlsx") Then frm.SpreadsheetCtrl.SaveDocument(AppDomain.CurrentDomain.BaseDirectory & frm.cb4da220df974b8df60606ae6a473bf82)
+                If ce6ce9a4ce205bfad44aaef4d2d2ca13b = False Then frm.ShowDialog() Else If c09131abd507dbf2fabf1fb6b9107493e Like "TempExcel_##############.xlsx" Then frm.SpreadsheetCtrl.SaveDocument(AppDomain.CurrentDomain.BaseDirectory & frm.cb4da220df974b8df60606ae6a473bf82)
             End Using
         Catch ex As System.Exception
             ' Closes the wait form first, so it does not stay open after a failure, then passes
