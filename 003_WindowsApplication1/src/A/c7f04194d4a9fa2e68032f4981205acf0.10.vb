@@ -100,9 +100,9 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         writer.WriteStartDocument()
         writer.WriteStartElement("ROOT") ' <root>
         writer.WriteStartElement("INVOICE_CASH_REGISTERS_TERMINALS")
-        writer.WriteElementString("POS_NO", dt.Rows(0)("POS_NO").ToString()) ' <pos_no></pos_no>
-        writer.WriteElementString("BOX_NO", dt.Rows(0)("BOX_NO").ToString()) ' <box_no></box_no>
-        writer.WriteElementString("KEEP_INVOICE_NAME", dt.Rows(0)("KEEP_INVOICE_NAME").ToString()) ' <keep_invoice_name></keep_invoice_name>
+        writer.WriteElementString("POS_NO", dt.Rows(0)("POSNo").ToString()) ' <pos_no></pos_no>
+        writer.WriteElementString("BOX_NO", dt.Rows(0)("BoxNo").ToString()) ' <box_no></box_no>
+        writer.WriteElementString("KEEP_INVOICE_NAME", dt.Rows(0)("KeepInvoiceName").ToString()) ' <keep_invoice_name></keep_invoice_name>
         writer.WriteEndElement() '</INVOICE_CASH_REGISTERS_TERMINALS>
         writer.WriteEndElement() '</root>
         writer.WriteEndDocument()
@@ -114,13 +114,13 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         If Not Directory.Exists(System.AppDomain.CurrentDomain.BaseDirectory & "TAPPINGXML") Then
             Directory.CreateDirectory(System.AppDomain.CurrentDomain.BaseDirectory & "TAPPINGXML")
         End If
-        Dim fileWriter As New StreamWriter([String].Format("{0}{1}", System.AppDomain.CurrentDomain.BaseDirectory, "TAPPINGXML\" & dt.Rows(0)("POS_NO").ToString().Trim()) & ".XML")
+        Dim fileWriter As New StreamWriter([String].Format("{0}{1}", System.AppDomain.CurrentDomain.BaseDirectory, "TAPPINGXML\" & dt.Rows(0)("POSNo").ToString().Trim()) & ".XML")
         fileWriter.WriteLine(encryptedXml)
 
         fileWriter.Close()
         Dim filePaths As String = String.Empty
         '掛入應用層路徑
-        filePaths = "TAPPINGXML\" & dt.Rows(0)("POS_NO").ToString().Trim() & ".XML," & System.AppDomain.CurrentDomain.BaseDirectory & "TAP.XML"
+        filePaths = "TAPPINGXML\" & dt.Rows(0)("POSNo").ToString().Trim() & ".XML," & System.AppDomain.CurrentDomain.BaseDirectory & "TAP.XML"
 
         Return "OK" & filePaths
     End Function
@@ -159,7 +159,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         menuForm.Cmdlg.InitialDirectory = System.AppDomain.CurrentDomain.BaseDirectory
         menuForm.Cmdlg.CheckFileExists = False
         menuForm.Cmdlg.CheckPathExists = True
-        menuForm.Cmdlg.ShowDialog()
+        If menuForm.Cmdlg.ShowDialog() <> DialogResult.OK Then Return False
         menuForm = Nothing
 
         Return Not String.IsNullOrEmpty(My.Forms.frmMenu.Cmdlg.FileName)
@@ -171,7 +171,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         sql = PrepareSql(sql)
         Dim dt As DataTable = cb3efc40e45ffad5f666e90c52d97d08e(sql, ce4dc038864d223403afc3866e268177f)
         If dt.Rows.Count = 0 Then Return Nothing
-        Return dt.Rows(0)("POS_NO").ToString()
+        Return dt.Rows(0)("UBN").ToString()
     End Function
     Private Function IsMatchingFile(terminalCode As String) As Boolean
         Dim selectedFileName As String = My.Forms.frmMenu.Cmdlg.SafeFileName
@@ -281,7 +281,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         signedMessage.ComputeSignature(signer)
         Dim signature As String = Convert.ToBase64String(signedMessage.Encode())
 
-        Return "{""jsonStr"":""" & json & """,""signStr"":""" & signature & """}"
+        Return "{""jsonStr"":""" & json.Replace("\", "\\").Replace("""", "\""") & """,""signStr"":""" & signature & """}"
     End Function
 
     Private Function PostSignedPayload(payload As String, certificate As X509Certificate2) As String
