@@ -69,7 +69,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             Dim lineNumber As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "line\s(\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line\s(\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    lineNumber = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line\s(\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    lineNumber = CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line\s(\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value)
                 End If
             End If
             Dim logged = cd216a9d82810d414a8a47dcaf00300dd(lineNumber, ex.Message, "7f04194d4a9fa2e68032f4981205acf0", "c7f04194d4a9fa2e68032f4981205acf0.vb", ce5e8b0f8e50cced981c60adbff5b6a8f, Nothing)
@@ -122,7 +122,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             Dim lineNumber As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "line\s(\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line\s(\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    lineNumber = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line\s(\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    lineNumber = CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line\s(\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value)
                 End If
             End If
             Dim logged = cd216a9d82810d414a8a47dcaf00300dd(lineNumber, ex.Message, "7f04194d4a9fa2e68032f4981205acf0", "c7f04194d4a9fa2e68032f4981205acf0.vb", ce5e8b0f8e50cced981c60adbff5b6a8f, Nothing)
@@ -177,10 +177,6 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         Try
             ' This defaults to False, so every early Exit Function reports failure.
             c4b9281c16102dabf325400a175ee0156 = False
-1:          If vtruyen = "" Then
-2:              DevExpress.XtraEditors.XtraMessageBox.Show("Kết nối FTP không thành công! Đường dẫn đến thư mục lưu trữ trống.", "Thông báo")
-3:              Exit Function
-4:          End If
 5:          If fileName.ToString().Substring(0, 1) = "\" Then
 6:              fileName = fileName.ToString().Substring(1)
 7:          End If
@@ -198,15 +194,17 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             ' When no row comes back, the connection fields keep their empty initial values.
             If table.Rows.Count > 0 Then
                 vtruyen = table.Rows(0)("vfolder").ToString.Trim
-                vtruyen = table.Rows(0)("vUsername").ToString.Trim
-                vtruyen = table.Rows(0)("vPassword").ToString.Trim
+                userName = table.Rows(0)("vUsername").ToString.Trim
+                vmk = table.Rows(0)("vPassword").ToString.Trim
             End If
+1:          If vtruyen = "" Then
+2:              DevExpress.XtraEditors.XtraMessageBox.Show("Kết nối FTP không thành công! Đường dẫn đến thư mục lưu trữ trống.", "Thông báo")
+3:              Exit Function
+4:          End If
             If c7457ad9fea160df7dfdb04bba8169b89 = ce518afb645be3b4b7a64c691bcc35cb6.ca5cd435a7e6ca175249e45aa842b20b2 And c287b4ebc67f05457df9ce217e7c713aa = "LDY" Then
                 Dim client As New WebClient()
                 ' Placeholder {4} is filled with 1 or 0 from c7ed8686e07fc409d4bfffda6a2e70b9b.
                 Dim uploadPath = String.Format("/update/version_3004.0.7.3/NEW/VELTELIX_Module/{4}/VELTELIX_files/VELTELIX_downloads/CCM4/tailieu/{0}/{1}_{2}_{3}", vtruyen, subFolder, userName, vmk, IIf(c7ed8686e07fc409d4bfffda6a2e70b9b, 1, 0), IIf(c45cba3f84fa2186cfc8730fbd5d84fe5, 1, 0), groupCode)
-                ' This message box blocks until dismissed, so the upload waits for the user.
-                Dim answer = DevExpress.XtraEditors.XtraMessageBox.Show("UploadUrl: " & uploadPath & " --- HostURL: " & c8b568319c672c6bb7ca500c361a274f5.cf37bfb8c5c420395be62a3a01075f576)
                 Dim response = client.UploadFile(c8b568319c672c6bb7ca500c361a274f5.cf37bfb8c5c420395be62a3a01075f576.ToUpper.Replace("WWW.", "") & uploadPath, Path.Combine(localFolder, fileName))
                 Return True
             End If
@@ -222,11 +220,11 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                     request = FtpWebRequest.Create(Trim(vtruyen) & Trim(fileName))
                     targetPath = Trim(c3c9880bbbf6379889bff068f42c229d6) & Trim(fileName)
                 Else
-                    request = FtpWebRequest.Create(Trim(vtruyen).TrimEnd("/") & "/" & subFolder.Trim() & "/" & Trim(fileName))
+                    request = FtpWebRequest.Create(Trim(vtruyen).TrimEnd("/") & "/" & c5d476bc01fcac384d4bc052190fc349f.Trim() & "/" & Trim(fileName))
                     targetPath = Trim(c3c9880bbbf6379889bff068f42c229d6).TrimEnd("/") & "/" & c5d476bc01fcac384d4bc052190fc349f.Trim() & "/" & Trim(fileName)
                 End If
                 Dim credentialText = String.Format("{0}\{1}", userName, vmk)
-                request.Credentials = New NetworkCredential(credentialText(0), credentialText(1))
+                request.Credentials = New NetworkCredential(userName, vmk)
                 request.Method = WebRequestMethods.Ftp.UploadFile
                 request.UsePassive = c7ed8686e07fc409d4bfffda6a2e70b9b
                 request.KeepAlive = c45cba3f84fa2186cfc8730fbd5d84fe5
