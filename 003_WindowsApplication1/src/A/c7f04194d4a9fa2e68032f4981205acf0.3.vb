@@ -52,7 +52,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 Dim completeFile = localPath & "\" & fileName & ".txt"
                 Dim isChecked As Boolean = cdb59a95b25eccd1edf414761257acd0c(localFile, completeFile)
 
-                Dim f As New System.Net.WebClient
+                Using f As New System.Net.WebClient
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "UploadFile " & localPath)
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "User " & c3c9880bbbf6379889bff068f42c229d6)
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "Password " & "****")
@@ -94,7 +94,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 ' The base address is upper-cased and a looked-up fragment is removed before the
                 ' query is appended.
                 Dim byteArr() As Byte = f.UploadFile(c8b568319c672c6bb7ca500c361a274f5.cf37bfb8c5c420395be62a3a01075f576.ToUpper.Replace(c66e7f00846d99edbab92739af19a48da.c345995ad21a0871329def4c607287960("59"), "") & url, Path.Combine(localPath, fileName & ".txt"))
-                f.Dispose()
+                End Using
 
                 fullPath = Trim(localPath) & "\" & Trim(fileName)
                 cb79709a5f2558736af1ce35c73716d57 = True
@@ -127,7 +127,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                     End If
 
 10:                 webRequest.Credentials = New Net.NetworkCredential(c6270493c49834ab7088042d4f9f196ed, c1cf5bde020dc3ea5fa1e91ca18c14e90)
-11:                 webRequest.Method = "GET"
+11:                 webRequest.Method = System.Net.WebRequestMethods.Ftp.UploadFile
                     webRequest.UsePassive = c7ed8686e07fc409d4bfffda6a2e70b9b
                     webRequest.KeepAlive = c45cba3f84fa2186cfc8730fbd5d84fe5
 
@@ -219,6 +219,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 End If
             Catch ex As Exception
                 c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+                Return New Tuple(Of Boolean, Integer)(False, 0)
             Finally
                 ' Runs on the early Returns too, so every opened connection is closed.
                 If (sftpConn IsNot Nothing) Then
