@@ -77,7 +77,7 @@ Partial Friend Module c7f04194d4a9fa2e68032f4981205acf0
                 xlApp.Cells(6, 1) = Trim(strLine)
 
                 ' Replaces strLine rather than appending, so row 7 holds only this part.
-                If Trim(c56a5f894ef1546588c645cae6a323c26) <> "" Then strLine = ", " & Trim(c56a5f894ef1546588c645cae6a323c26)
+                strLine = If(Trim(c56a5f894ef1546588c645cae6a323c26) <> "", ", " & Trim(c56a5f894ef1546588c645cae6a323c26), "")
 
                 xlApp.Cells(7, 1) = Trim(strLine)
 
@@ -152,7 +152,7 @@ Partial Friend Module c7f04194d4a9fa2e68032f4981205acf0
             ' limits each regex call.
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "on line", Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Text.RegularExpressions.Regex.Match(ex.StackTrace, "on line", Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    intLineNo = CInt(ex.StackTrace.Substring(Text.RegularExpressions.Regex.Match(ex.StackTrace, "on line", Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    intLineNo = CInt(Val(ex.StackTrace.Substring(Text.RegularExpressions.Regex.Match(ex.StackTrace, "on line", Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 7)))
                 End If
             End If
             c515390881e243032b0653cc35568939a.cd216a9d82810d414a8a47dcaf00300dd(intLineNo, ex.Message, "", "", ce5e8b0f8e50cced981c60adbff5b6a8f, Nothing)
