@@ -45,7 +45,7 @@ ByVal captionText As String)
                 ' call is skipped.
                 ce87768d4dd4b83995dd7aa3ac1b20f80()
                 Dim counter As Integer = 0
-                Dim excelApp As New Microsoft.Office.Interop.Excel.Application
+                Dim excelApp As Microsoft.Office.Interop.Excel.Application
                 Dim workSheet As New Microsoft.Office.Interop.Excel.Worksheet
                 Dim activeSheet As New Microsoft.Office.Interop.Excel.Worksheet
                 Dim headerText As String = ""
@@ -159,7 +159,7 @@ ByVal captionText As String)
                 '----------------------------> ISI DATA <------------------------------
                 '----------------------------> TITLE REPORT <------------------------------
 
-                excelApp.Range(excelApp.Cells(8, 1), excelApp.Cells(9, columnCount)).VerticalAlignment = DevExpress.Utils.VertAlignment.Center
+                excelApp.Range(excelApp.Cells(8, 1), excelApp.Cells(9, columnCount)).VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignCenter
                 ' Starts at row 9 so the letterhead text in rows 1 to 8 does not widen the
                 ' columns. It also covers one column past columnCount.
                 excelApp.Range(excelApp.Cells(9, 1), excelApp.Cells(rowCount + 9, columnCount + 1)).Columns.AutoFit()
@@ -204,7 +204,7 @@ ByVal captionText As String)
                     ' errorLine stays 0 when there is no match or the match starts at index 0. The
                     ' number is read from six characters past the match start.
                     If Val(Regex.Match(ex.StackTrace, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(68461), RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                        errorLine = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(68461), RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                        errorLine = CInt(Val(Regex.Match(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(68461), RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6), "^\d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Value))
                     End If
                 End If
 
