@@ -267,26 +267,29 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 ' system proxy.
                 request.Proxy = Nothing
 
-                Dim response As System.Net.FtpWebResponse = DirectCast(request.GetResponse(), System.Net.FtpWebResponse)
-                Dim responseStream As System.IO.Stream = response.GetResponseStream()
-                ' FileMode.Create truncates an existing file. It is opened only after GetResponse
-                ' succeeds, so a failed request leaves any existing local file untouched.
-                Dim fileStream As New System.IO.FileStream(fullLocalPath, System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
+                Using response As System.Net.FtpWebResponse = DirectCast(request.GetResponse(), System.Net.FtpWebResponse)
+                    Using responseStream As System.IO.Stream = response.GetResponseStream()
+                        ' FileMode.Create truncates an existing file. It is opened only after GetResponse
+                        ' succeeds, so a failed request leaves any existing local file untouched.
+                        Using fileStream As New System.IO.FileStream(fullLocalPath, System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
 
-                Dim buffer(2047) As Byte
-                Dim bytesRead As Integer = 0
+                            Dim buffer(2047) As Byte
+                            Dim bytesRead As Integer = 0
 
-                ' The loop stops when Read returns 0. That last pass writes zero bytes, which
-                ' changes nothing.
-                Do
-                    bytesRead = responseStream.Read(buffer, 0, buffer.Length)
-                    fileStream.Write(buffer, 0, bytesRead)
-                Loop While bytesRead <> 0
+                            ' The loop stops when Read returns 0. That last pass writes zero bytes, which
+                            ' changes nothing.
+                            Do
+                                bytesRead = responseStream.Read(buffer, 0, buffer.Length)
+                                fileStream.Write(buffer, 0, bytesRead)
+                            Loop While bytesRead <> 0
 
-                responseStream.Close()
-                fileStream.Flush()
-                fileStream.Close()
-                response.Close()
+                            responseStream.Close()
+                            fileStream.Flush()
+                            fileStream.Close()
+                            response.Close()
+                        End Using
+                    End Using
+                End Using
             Catch webEx As System.Net.WebException
                 ' The response may be Nothing or not an FTP response, so the message keeps the
                 ' WebException text unless a server status description is available.
