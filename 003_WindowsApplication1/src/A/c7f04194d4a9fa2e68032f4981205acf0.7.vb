@@ -43,8 +43,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                                         ' Any exception while reading the rule or the value is
                                         ' swallowed, and the control is passed over as if filled.
                                         ' This covers a control with no rule in
-                                        ' DxValidationProvider1, or a Nothing value on which
-                                        ' ToString is late-bound.
+                                        ' DxValidationProvider1.
                                         Try
 
                                             If frmClientEntry.loUsrGenInfo.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "System.Windows.Forms.RequiredFieldValidationRule" Or frmClientEntry.loUsrGenInfo.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "" Then
@@ -54,7 +53,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                                                 ' Text. Changing that text in the validation
                                                 ' provider removes the field from this check.
                                                 If frmClientEntry.loUsrGenInfo.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ErrorText.ToString = "This value is mandatory" Then
-                                                    If leEnumControls.Control.EditValue.ToString.Trim = "" Then
+                                                    If Convert.ToString(leEnumControls.Control.EditValue).Trim = "" Then
                                                         ' The message takes the field's name from the layout
                                                         ' item's CustomizationFormText, so that text must be
                                                         ' set for the message to be readable.
@@ -97,7 +96,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
 
                                             If frmClientEntry.loUsrLDDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "System.Windows.Forms.RequiredFieldValidationRule" Or frmClientEntry.loUsrLDDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "" Then
                                                 If frmClientEntry.loUsrLDDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ErrorText.ToString = "This value is mandatory" Then
-                                                    If leEnumControls.Control.Properties.ToString.Trim = "" Then
+                                                    If Convert.ToString(leEnumControls.Control.EditValue).Trim = "" Then
                                                         XtraMessageBox.Show(leEnumControls.Properties.CustomizationFormText & " is Mandatory")
                                                         leEnumControls.Control.Focus()
                                                         ValidateMandatoryFields = False
@@ -135,7 +134,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
 
                                             If frmClientEntry.loUsrCDSLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "System.Windows.Forms.RequiredFieldValidationRule" Or frmClientEntry.loUsrCDSLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "" Then
                                                 If frmClientEntry.loUsrCDSLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ErrorText.ToString = "This value is mandatory" Then
-                                                    If leEnumControls.Control.Properties.ToString.Trim = "" Then
+                                                    If Convert.ToString(leEnumControls.Control.EditValue).Trim = "" Then
                                                         XtraMessageBox.Show(leEnumControls.Properties.CustomizationFormText & " is Mandatory")
                                                         leEnumControls.Control.Focus()
                                                         ValidateMandatoryFields = False
@@ -172,7 +171,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
 
                                         If frmClientEntry.loUsrCDSLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "System.Windows.Forms.RequiredFieldValidationRule" Or frmClientEntry.loUsrCDSLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "" Then
                                             If frmClientEntry.loUsrCDSLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ErrorText.ToString = "This value is mandatory" Then
-                                                If leEnumControls.Control.Properties.ToString.Trim = "" Then
+                                                If Convert.ToString(leEnumControls.Control.EditValue).Trim = "" Then
                                                     XtraMessageBox.Show(leEnumControls.Properties.CustomizationFormText & " is Mandatory")
                                                     leEnumControls.Control.Focus()
                                                     ValidateMandatoryFields = False
@@ -232,7 +231,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
 
                                             If frmClientEntry.loUsrCDSLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "System.Windows.Forms.RequiredFieldValidationRule" Or frmClientEntry.loUsrCDSLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "" Then
                                                 If frmClientEntry.loUsrCDSLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ErrorText.ToString = "This value is mandatory" Then
-                                                    If leEnumControls.Control.Properties.ToString.Trim = "" Then
+                                                    If Convert.ToString(leEnumControls.Control.EditValue).Trim = "" Then
                                                         XtraMessageBox.Show(leEnumControls.Properties.CustomizationFormText & " is Mandatory")
                                                         leEnumControls.Control.Focus()
                                                         ValidateMandatoryFields = False
@@ -268,7 +267,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
 
                                         If frmClientEntry.loUsrNSDLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "System.Windows.Forms.RequiredFieldValidationRule" Or frmClientEntry.loUsrNSDLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ToString.Trim <> "" Then
                                             If frmClientEntry.loUsrNSDLDetails.DxValidationProvider1.GetValidationRule(leEnumControls.Control).ErrorText.ToString = "This value is mandatory" Then
-                                                If leEnumControls.Control.Properties.ToString.Trim = "" Then
+                                                If Convert.ToString(leEnumControls.Control.EditValue).Trim = "" Then
                                                     XtraMessageBox.Show(leEnumControls.Properties.CustomizationFormText & " is Mandatory")
                                                     leEnumControls.Control.Focus()
                                                     ValidateMandatoryFields = False
@@ -351,7 +350,8 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                                         Try
                                             ' Controls whose run-time type name equals
                                             ' Constants.NLabel are tested through EditValue. Every
-                                            ' other control is tested through Properties. Unlike
+                                            ' other control is tested through EditValue converted
+                                            ' with Convert.ToString. Unlike
                                             ' the tab checks, these branches show a message but do
                                             ' not move focus.
                                             If leEnumControls.Control.GetType.Name = Constants.NLabel Then
@@ -361,7 +361,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                                                     Exit Function
                                                 End If
                                             Else
-                                                If leEnumControls.Control.Properties.ToString.Trim = "" Then
+                                                If Convert.ToString(leEnumControls.Control.EditValue).Trim = "" Then
                                                     Dim ulbTest1 As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(loDatatable.Rows(lincnt).Item(3).ToString.Trim & " is Mandatory", "Required")
                                                     ValidateMandatoryFields = False
                                                     Exit Function
@@ -401,7 +401,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                                                     Exit Function
                                                 End If
                                             Else
-                                                If leEnumControls.Control.Properties.ToString.Trim = "" Then
+                                                If Convert.ToString(leEnumControls.Control.EditValue).Trim = "" Then
                                                     DevExpress.XtraEditors.XtraMessageBox.Show(loDatatable.Rows(lincnt).Item(3).ToString.Trim & " is Mandatory", "Required")
                                                     ValidateMandatoryFields = False
                                                     Exit Function
@@ -438,7 +438,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                                                     Exit Function
                                                 End If
                                             Else
-                                                If leEnumControls.Control.Properties.ToString.Trim = "" Then
+                                                If Convert.ToString(leEnumControls.Control.EditValue).Trim = "" Then
                                                     Dim ulbTest1 As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(loDatatable.Rows(lincnt).Item(3).ToString.Trim & " is Mandatory", "Required")
                                                     ValidateMandatoryFields = False
                                                     Exit Function
