@@ -141,7 +141,9 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                     For j As Integer = 0 To c3adbea1d91024ddcc2228532d434e7a9.Columns.Count - 1
                         ' A cell value of Nothing makes ToString throw. The Catch then closes the
                         ' file, and the function returns False.
-                        strString = strString & c3adbea1d91024ddcc2228532d434e7a9.GetRowCellValue(i, c3adbea1d91024ddcc2228532d434e7a9.Columns(j)).ToString.Trim & c6afbce8f86f6e51f9faf758f0bd4d6b1
+                        If c3adbea1d91024ddcc2228532d434e7a9.Columns(j).Visible = True Then
+                            strString = strString & c3adbea1d91024ddcc2228532d434e7a9.GetRowCellValue(i, c3adbea1d91024ddcc2228532d434e7a9.Columns(j)).ToString.Trim & c6afbce8f86f6e51f9faf758f0bd4d6b1
+                        End If
                         strString = strString.Replace(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4386), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(5403)).Trim
                         strString = strString.Replace(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6597226), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(5403))
                     Next
@@ -168,7 +170,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         Dim l3 As String = String.Format(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4697292), l2, l1)
         Dim request As Net.FtpWebRequest = CType(Net.WebRequest.Create(c5ba50f5dd2364eecf853d976a6f853b9), Net.FtpWebRequest)
         request.Method = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1130598)
-        request.Credentials = New Net.NetworkCredential(l3(0), l3(1))
+        request.Credentials = New Net.NetworkCredential(l2, l1)
         Try
             ' FtpWebRequest raises WebException for an FTP error reply, so reaching Return means
             ' the server accepted the request. Using disposes the response.
