@@ -120,6 +120,10 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         End If
         ' ce03666fac0abc2e8c311528751e0dcd2 must have at least one element.
         resultTable = c6fed5ebee57f1c32260f976a45f3a2b4.c5f4bef62827c9607535c22612fad4ea9(sql, ce5e8b0f8e50cced981c60adbff5b6a8f, c74fbbcea1f7cab9c4ae6d7f2590d5c99, ce03666fac0abc2e8c311528751e0dcd2(0), errorText, ce4dc038864d223403afc3866e268177f)
+        If errorText <> String.Empty OrElse resultTable Is Nothing OrElse resultTable.Rows.Count = 0 Then
+            mail.Dispose()
+            Throw New InvalidOperationException(If(errorText <> String.Empty, errorText, "The lookup returned no row."))
+        End If
         Dim body As String = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6602617)
         body = body & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1963346)
         ' Rows(0) needs the query to return a row. This call is outside any Try, so an empty
@@ -136,8 +140,12 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         smtp.EnableSsl = cfe0bb37c552517c1dcaaf13676eba7e1
         Dim userToken As String = String.Empty
         ' SendAsync returns before the mail is sent, and send failures are reported only through
-        ' SendCompleted, which is not handled here. The logging statement below therefore runs
-        ' whether or not the mail goes out.
+        ' SendCompleted, whose handler here only releases the client and the message. The logging
+        ' statement below therefore runs whether or not the mail goes out.
+        AddHandler smtp.SendCompleted, Sub(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+                                           mail.Dispose()
+                                           smtp.Dispose()
+                                       End Sub
         smtp.SendAsync(mail, userToken)
 
         sql = String.Empty
