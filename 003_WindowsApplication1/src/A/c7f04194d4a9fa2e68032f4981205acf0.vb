@@ -171,7 +171,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             position = buffer.ToInt32()
 
             For index = 1 To processCount
-                cd2600470f80c6205b8960bdbe689b78d(processInfo.ToString, CStr(position), Len(processInfo))
+                processInfo = CType(System.Runtime.InteropServices.Marshal.PtrToStructure(New IntPtr(position), GetType(cdcae8c6bf14a349b200f4aca38675c9c)), cdcae8c6bf14a349b200f4aca38675c9c)
 
                 If processId = processInfo.c1f9dc9718f6901eea66f2f552ece3767 Then
                     result = processInfo.c633c138698815eaad85e24dfe9f1f43a
@@ -182,6 +182,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 ' - 1) * Len(processInfo).
                 position = position + Len(processInfo)
             Next
+            freePointer = buffer.ToInt64()
             c95e4c9548b0f5c394fa1585de6f614fb(freePointer)
         End If
         Return result
