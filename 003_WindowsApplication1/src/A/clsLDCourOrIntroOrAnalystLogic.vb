@@ -162,6 +162,7 @@ Class clsLDCourOrIntroOrAnalystLogic
 
         ' A return without a semicolon splits into one part, so no lookup runs.
         arrResult = Split(frmSearch.pcSearchRetString, ";")
+        frmSearch.Dispose()
 
         If arrResult.Count > 1 Then
             frmMaster.FindIndex(String.Format("LDCillorOrAnalystNo = '{0}'", arrResult(1)), arrResult(0), True, False)
@@ -196,6 +197,7 @@ Class clsLDCourOrIntroOrAnalystLogic
             dlgResult = .ShowDialog(Me.frmMaster)
             ' A browse that returns nothing leaves the current record unchanged.
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Return
             End If
 
@@ -205,6 +207,7 @@ Class clsLDCourOrIntroOrAnalystLogic
 
 
         arrResult = Split(frmBrowse.pcBrowRetString, strSeparator2)
+        frmBrowse.Dispose()
         ' Part 1 holds the record number matched on LDCillorOrAnalystNo and part 0 is passed along
         ' to FindIndex, so a return with fewer than two parts finds nothing.
         If arrResult.Count > 1 Then
