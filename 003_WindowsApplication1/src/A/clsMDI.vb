@@ -24,6 +24,7 @@ Class clsMDI
         ' that copy.
         Dim dtGrid As DataTable = CType(CType(view, BaseView).DataSource, DataView).ToTable
         Dim lastIndex As Integer = view.RowCount - 1
+        If lastIndex < 0 Then Return False
         ' Only the row whose index equals RowCount - 1 takes part, so the minimum is that single
         ' row's value.
         Dim lowest As Object =
@@ -140,7 +141,8 @@ Class clsMDI
         Dim dtGrid As DataTable = CType(CType(view, BaseView).DataSource, DataView).ToTable
         Dim found As Object =
             (From gridRow In dtGrid.Rows
-                 Where gridRow.Item(fromColName) >= gridRow.Item(toColName)
+                 Where IsDBNull(gridRow.Item(fromColName)) OrElse IsDBNull(gridRow.Item(toColName)) OrElse
+                       gridRow.Item(fromColName) >= gridRow.Item(toColName)
              Select gridRow).FirstOrDefault
         If found Is Nothing Then
             Return True
