@@ -134,6 +134,7 @@ Partial Friend Class FrmAuditLdReports_Helper
         If IsDBNull(e.DisplayText) Then Exit Sub
         moForeColorBrush = New SolidBrush(e.Appearance.ForeColor)
         e.Graphics.DrawString(e.DisplayText, e.Appearance.Font, moForeColorBrush, e.Bounds)
+        moForeColorBrush.Dispose()
     End Sub
 
 

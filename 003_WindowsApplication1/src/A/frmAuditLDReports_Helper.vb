@@ -126,6 +126,7 @@ Namespace Global.A
             If Not IsDBNull(e.DisplayText) Then
                 mBrush = New SolidBrush(e.Appearance.ForeColor)
                 e.Graphics.DrawString(e.DisplayText, e.Appearance.Font, mBrush, e.Bounds)
+                mBrush.Dispose()
             End If
         End Sub
 
