@@ -85,7 +85,7 @@ Namespace Global.A
                 Dim strLineCode As Integer
                 If Regex.IsMatch(ex.StackTrace, "C:\\", RegexOptions.None, TimeSpan.FromSeconds(1)) = True Then
                     If Val(Regex.Match(ex.StackTrace, "C:\\", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                        strLineCode = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "C:\\", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                        Integer.TryParse(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "C:\\", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6), strLineCode)
                     End If
                 End If
                 RecordErrorToDatabase(strLineCode, ex.Message, String.Empty, judul, gDB_CONNECT_STRING, Nothing)
@@ -111,11 +111,14 @@ Namespace Global.A
                 If TYPE_APPLICATION = APPLICATION_TYPE.WEB_SERVICE Then
                     lsResponse = CCMService.WebHttp.ProductService.fngetwebresponse(pURL)
                 Else
-                    Dim webClient As New WebClient()
-                    Dim responseStream As Stream = webClient.OpenRead(pURL)
-                    Dim responseReader As New StreamReader(responseStream)
-                    ' Only the first line of the response is read.
-                    lsResponse = responseReader.ReadLine()
+                    Using webClient As New WebClient()
+                        Using responseStream As Stream = webClient.OpenRead(pURL)
+                            Using responseReader As New StreamReader(responseStream)
+                                ' Only the first line of the response is read.
+                                lsResponse = responseReader.ReadLine()
+                            End Using
+                        End Using
+                    End Using
                 End If
                 Return lsResponse
             Catch ex As Exception
@@ -153,7 +156,7 @@ Namespace Global.A
                 ' Option Compare Text makes this comparison case-insensitive; any other company
                 ' code always passes.
                 If gCOMPANY_CODE = "BRIMELIN" Then
-                    If gUSER_LOGIN_CODE.Trim = "" Or gUSER_ACCESS_LEVEL.ToString.Trim = "" Or gUSER_ID.Trim = "" Then
+                    If If(gUSER_LOGIN_CODE, "").Trim = "" Or gUSER_ACCESS_LEVEL.ToString.Trim = "" Or If(gUSER_ID, "").Trim = "" Then
                         Dim hasil As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Connection to database server has failed!" & "Please try again later", "Connection Error")
                         lbResult = False
                     End If
