@@ -31,6 +31,7 @@ Partial Module modGeneral
         Dim sF As String = String.Join(" ", pValues.Skip(2)).Trim
 
         Dim dc As New Dictionary(Of String, String) From {
+                {"CCODE", strTable},
                 {"CCODEDESC", dr("PCODEDESC").ToString()},
                 {"CPARENT", dr("PPARENT").ToString},
                 {"CSY", sF},
@@ -93,6 +94,7 @@ Partial Module modGeneral
                 ofrmGrid.grConClient.DataSource = gvTable
                 ofrmGrid.StartPosition = FormStartPosition.CenterParent
                 Dim dlr As DialogResult = ofrmGrid.ShowDialog(frm)
+                ofrmGrid.Dispose()
 
             End If
         End If
@@ -192,9 +194,10 @@ Partial Module modGeneral
         End Try
     End Function
     Public Function TieneAcceso() As Boolean
+        TieneAcceso = True
         If Not My.Forms.frmMain.MastInfo.Enabled Then
             DevExpress.XtraEditors.XtraMessageBox.Show("You do not have access to this option.")
-            TieneAcceso = True
+            TieneAcceso = False
         End If
 
     End Function
