@@ -446,7 +446,6 @@ Public Class AddressContRequest
             Return _MobileNo1
         End Get
         Set(value As String)
-            _MobileNo1 = value
             PropertyValueChanged(_MobileNo1, value, ContactChanged, "Y", "N")
             _MobileNo1 = value
             OnPropertyChanged("MobileNo1")
