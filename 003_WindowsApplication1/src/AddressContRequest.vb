@@ -461,7 +461,6 @@ Public Class AddressContRequest
             Return mobile1
         End Get
         Set(value As String)
-            mobile1 = value
             PropertyValueChanged(mobile1, value, ContactChanged, Encoded.StringTable.GetString(2193), Encoded.StringTable.GetString(2134))
             mobile1 = value
             OnPropertyChanged(Encoded.StringTable.GetString(1270143))
