@@ -36,7 +36,7 @@ Partial Public Class BankDetail
             Return _BankCode
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_BankCode, value, BankChanged, "Y", "N")
             _BankCode = value
             OnPropertyChanged("BankCode")
         End Set
@@ -48,7 +48,7 @@ Partial Public Class BankDetail
             Return _BankName
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_BankName, value, BankChanged, "Y", "N")
             _BankName = value
             OnPropertyChanged("BankName")
         End Set
@@ -88,7 +88,7 @@ Partial Public Class BankDetail
             Return _BranchCode
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_BranchCode, value, BankChanged, "Y", "N")
             _BranchCode = value
             OnPropertyChanged("BranchCode")
         End Set
@@ -99,7 +99,7 @@ Partial Public Class BankDetail
             Return _MicrCode
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_MicrCode, value, BankChanged, "Y", "N")
             _MicrCode = value
             OnPropertyChanged("MicrCode")
         End Set
@@ -110,7 +110,7 @@ Partial Public Class BankDetail
             Return _RTGSName
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_RTGSName, value, BankChanged, "Y", "N")
             _RTGSName = value
             OnPropertyChanged("RTGSName")
         End Set
@@ -121,7 +121,7 @@ Partial Public Class BankDetail
             Return _IFSCCode
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_IFSCCode, value, BankChanged, "Y", "N")
             _IFSCCode = value
             OnPropertyChanged("IFSCCode")
         End Set
@@ -132,7 +132,7 @@ Partial Public Class BankDetail
             Return _AcName
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_AcName, value, BankChanged, "Y", "N")
             _AcName = value
             OnPropertyChanged("AcName")
         End Set
