@@ -35,7 +35,7 @@ Partial Public Class BankDetailDp
             Return _BankCode
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_BankCode, value, BankChanged, "Y", "N")
             _BankCode = value
             OnPropertyChanged("BankCode")
         End Set
@@ -47,7 +47,7 @@ Partial Public Class BankDetailDp
             Return _BankName
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_BankName, value, BankChanged, "Y", "N")
             _BankName = value
             OnPropertyChanged("BankName")
         End Set
@@ -87,7 +87,7 @@ Partial Public Class BankDetailDp
             Return _BranchCode
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_BranchCode, value, BankChanged, "Y", "N")
             _BranchCode = value
             OnPropertyChanged("BranchCode")
         End Set
@@ -98,7 +98,7 @@ Partial Public Class BankDetailDp
             Return _MicrCode
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_MicrCode, value, BankChanged, "Y", "N")
             _MicrCode = value
             OnPropertyChanged("MicrCode")
         End Set
@@ -109,7 +109,7 @@ Partial Public Class BankDetailDp
             Return _RTGSName
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_RTGSName, value, BankChanged, "Y", "N")
             _RTGSName = value
             OnPropertyChanged("RTGSName")
         End Set
@@ -120,7 +120,7 @@ Partial Public Class BankDetailDp
             Return _IFSCCode
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_IFSCCode, value, BankChanged, "Y", "N")
             _IFSCCode = value
             OnPropertyChanged("IFSCCode")
         End Set
@@ -131,7 +131,7 @@ Partial Public Class BankDetailDp
             Return _AcName
         End Get
         Set(ByVal value As String)
-            PropertyValueChanged(_DefaultFlag, value, BankChanged, "Y", "N")
+            PropertyValueChanged(_AcName, value, BankChanged, "Y", "N")
             _AcName = value
             OnPropertyChanged("AcName")
         End Set
