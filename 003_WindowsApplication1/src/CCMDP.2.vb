@@ -22,7 +22,7 @@ Public Class CCMDP
     ''' </summary>
     Public Sub New(ByVal pDpList As List(Of Depository), ByRef pNavCtrl As DevExpress.XtraNavBar.NavBarControl)
         Me.New()
-        MyBase.DepositoryShown.AddRange(pDpList)
+        MyBase.DepositoryShown.AddRange(pDpList.Select(Function(dp) New DpDetail(dp)))
         NavCtrl = pNavCtrl
         OnInitialise()
     End Sub
