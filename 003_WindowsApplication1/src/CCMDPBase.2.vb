@@ -130,9 +130,7 @@ Public Class CCMFileTransfer
                 ' File.Copy without overwrite throws when the target exists, so any earlier copy
                 ' is removed first.
                 If IO.File.Exists(pcFileName) Then IO.File.Delete(pcFileName)
-                ' The source is the same-named file in gcLocalOutPutFolder, not pcFilePath. The
-                ' existence check at the top covers pcFilePath only.
-                System.IO.File.Copy(gcLocalOutPutFolder & "\" & fileInfo.Name, GetDpOutputPath(pDpName) & "\" & fileInfo.Name)
+                System.IO.File.Copy(fileInfo.FullName, GetDpOutputPath(pDpName) & "\" & fileInfo.Name)
 
             End If
 
@@ -150,9 +148,8 @@ Public Class CCMFileTransfer
         Dim finfo = New IO.FileInfo(pfilepath)
 
         ' The SFTP choice depends on the global gcHostname, not on pftpHostName. Under Option
-        ' Compare Text, "SFTP" also matches. A trimmed value shorter than four characters makes
-        ' Substring throw.
-        If Trim(gcHostname).Substring(0, 4) = "sftp" Then
+        ' Compare Text, "SFTP" also matches.
+        If Strings.Left(Trim(gcHostname), 4) = "sftp" Then
             Return CopyFileusingSFTP(pfilepath, (Trim(finfo.Name)), Val(pftpPortNo), pftpHostName, pftpUserName, pftpPwd, "N", Nothing)
         End If
 
@@ -167,6 +164,7 @@ Public Class CCMFileTransfer
             request.UsePassive = gbUsePassive
             request.KeepAlive = gbkeepalive
             request.Proxy = Nothing
+            request.EnableSsl = pftpHostName.ToUpper().Contains("FTPS://")
 
             ' The whole file is read into memory and written in one call.
             Dim bytes As Byte() = IO.File.ReadAllBytes(pfilepath)
@@ -350,7 +348,9 @@ Public Class CCMFileTransfer
             lcftpHostName = pcftpHostName
         End If
 
-        If (pcftpHostName.ToUpper().Contains("FTP")) Then
+        If (pcftpHostName.ToUpper().Contains("FTPS:")) Then
+            lcftpHostName = Strings.Replace(lcftpHostName, "ftps://", "ftp://", 1, 1, CompareMethod.Text)
+        ElseIf (pcftpHostName.ToUpper().Contains("FTP:")) Then
             lcftpHostName = String.Format("{0}", lcftpHostName)
         Else
             lcftpHostName = String.Format("{0}{1}", "ftp://", lcftpHostName)
@@ -468,7 +468,7 @@ Public Class CCMSearchLookupEditView
             Return
         End If
 
-        Dim lclt1 = Me.CreateDataController().GetAllFilteredAndSortedRows()
+        Dim lclt1 = Me.DataController.GetAllFilteredAndSortedRows()
 
         ' Every row that passes the current filter is ticked, so a search selects all visible
         ' matches.

@@ -70,10 +70,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        ''' <summary>The rows of the view in the order it shows them.</summary>
-        Public Function CreateDataController() As DevExpress.Data.BaseGridController
-            Return New DevExpress.Data.BaseGridController(Rows())
-        End Function
+        ''' <summary>The view's data controller: the rows of the view in the order it shows them.</summary>
+        Public ReadOnly Property DataController As DevExpress.Data.BaseGridController
+            Get
+                Return New DevExpress.Data.BaseGridController(Rows())
+            End Get
+        End Property
 
         Protected Function Rows() As IList
             If GridControl Is Nothing Then Return Nothing
