@@ -6,7 +6,10 @@ Public Class CCMFile
         Me.FilePath = String.Empty
         Me.FileName = String.Empty
         Me.FilePath = lcFilepath
+        mcFolderPath = lcFilepath
     End Sub
+    ' The folder the files are written to; FilePath holds the last file's full path after a write.
+    Private mcFolderPath As String
     Public Property FilePath As String
     Public Property FileName As String
     Private Sub DeleteFile(Optional pcFilePath As String = Nothing)
@@ -21,7 +24,7 @@ Public Class CCMFile
     Public Function WriteFile(ByVal pcData As String, Optional ByVal pcFilePath As String = Nothing, Optional ByVal pcFileName As String = Nothing) As Boolean
 
         If pcFilePath IsNot Nothing Then
-            Me.FilePath = pcFilePath
+            mcFolderPath = pcFilePath
         End If
         Try
             If pcFileName IsNot Nothing Then
@@ -30,8 +33,9 @@ Public Class CCMFile
                 Me.FileName = GetFileName("CCMLogs")
             End If
 
-            ' From here FilePath holds the full path of the file, not the folder.
-            FilePath = FilePath & "\" & FileName
+            ' From here FilePath holds the full path of the file (the callers transfer it); the
+            ' folder stays in mcFolderPath for the next write.
+            FilePath = mcFolderPath & "\" & FileName
 
             DeleteFile(FilePath)
 
