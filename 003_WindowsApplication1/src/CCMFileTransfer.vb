@@ -55,7 +55,7 @@ Public Class CCMFileTransfer
                 If IO.File.Exists(pcDPFilePath) Then
                     IO.File.Delete(pcDPFilePath)
                 End If
-                IO.File.Copy(AppPath + "\" + moFileInfo.Name, CCMDPPath(pDpName) + "\" + moFileInfo.Name)
+                IO.File.Copy(moFileInfo.FullName, CCMDPPath(pDpName) + "\" + moFileInfo.Name)
             End If
         Catch ex As Exception
             ShowError(ex, Nothing)
@@ -70,7 +70,7 @@ Public Class CCMFileTransfer
         Dim lofile As New FileInfo(pfilepath)
         Dim x As Boolean = False
 
-        If Trim(AppftpHostName).Substring(0, 4) = "TEST" Then 'For Testing Purpose
+        If Strings.Left(Trim(AppftpHostName), 4) = "TEST" Then 'For Testing Purpose
             x = UploadFileToFTP(pfilepath, Trim(lofile.Name), CInt(Val(pftpPortNo)), pftpHostName, pftpUserName, pftpPwd)
         Else
 
@@ -85,6 +85,7 @@ Public Class CCMFileTransfer
                 reqFTP.UsePassive = AppftpUsePassive
                 reqFTP.KeepAlive = AppftpKeepAlive
                 reqFTP.Proxy = Nothing
+                reqFTP.EnableSsl = pftpHostName.ToUpper().Contains("FTPS://")
 
                 Dim buffer As Byte() = File.ReadAllBytes(pfilepath)
                 Using str As IO.Stream = reqFTP.GetRequestStream()
@@ -231,7 +232,7 @@ Public Class CCMFileTransfer
         End If
 
         If pftpHostName.ToUpper().Contains("FTPS://") Then
-            lcftpHostName = String.Format("{0}", lcftpHostName)
+            lcftpHostName = Strings.Replace(lcftpHostName, "ftps://", "ftp://", 1, 1, CompareMethod.Text)
         Else
             lcftpHostName = String.Format("{0}{1}", "ftp://", lcftpHostName)
         End If
