@@ -99,6 +99,7 @@ Public Class CCMFormSerialise
 
         Dim xmltxtWriter As New XmlTextWriter(FilePath & FileUid & mcSerialiseFileName, System.Text.Encoding.Default)
 
+        Try
         With xmltxtWriter
             .Formatting = Formatting.Indented
             .WriteStartDocument()
@@ -110,8 +111,10 @@ Public Class CCMFormSerialise
             .WriteEndElement()
             .WriteEndDocument()
             .Flush()
-            .Close()
         End With
+        Finally
+            xmltxtWriter.Close()
+        End Try
        
     End Sub
 
@@ -147,6 +150,10 @@ Public Class CCMFormSerialise
 
         Dim lData As DataTable
        
+        If File.Exists(FilePath & FileUid & pGridCtrl.MainView.Name & ".xml") Then
+            File.Delete(FilePath & FileUid & pGridCtrl.MainView.Name & ".xml")
+        End If
+
         If pGridCtrl.DataSource Is Nothing Then Exit Sub
 
         If (pGridCtrl.DataSource).GetType.Equals(GetType(DataTable)) Then
@@ -156,8 +163,7 @@ Public Class CCMFormSerialise
         End If
         ' Create Table name
         lData = New DataTable
-        ' Copy keeps the source table's name, so this view name survives only when the source is
-        ' neither a DataTable nor a DataView.
+        ' Copy keeps the source table's name, so this view name is replaced by it below.
         lData.TableName = pGridCtrl.MainView.Name
         ' Get Grid data as Data Table
         If (pGridCtrl.DataSource).GetType.Equals(GetType(DataTable)) Then
@@ -167,6 +173,9 @@ Public Class CCMFormSerialise
         ElseIf (pGridCtrl.DataSource).GetType.Equals(GetType(DataView)) _
           Or (pGridCtrl.DataSource).GetType.FullName.Equals("System.Data.LinqDataView") Then
             lData = DirectCast(pGridCtrl.DataSource, DataView).ToTable.Copy
+        Else
+            lData.Dispose()
+            Exit Sub
         End If
 
         ' Add created table to Dataset
@@ -321,6 +330,7 @@ Public Class CCMFormSerialise
                 GetType(DevExpress.XtraEditors.SpinEdit).FullName, _
                 GetType(DevExpress.XtraEditors.ComboBoxEdit).FullName, _
                 GetType(DevExpress.XtraGrid.GridControl).FullName, _
+                GetType(CcmLDMasterGrid).FullName, _
                 GetType(DevExpress.XtraEditors.CheckedComboBoxEdit).FullName
                 ' We need these controls
                 moCtrls.Add(ctrl)
@@ -351,7 +361,9 @@ Public Class CCMFormSerialise
                 DirectCast(ctrl, DevExpress.XtraEditors.TextEdit).Text = AssignValue(pNode("Text").FirstChild)
             Case GetType(DevExpress.XtraEditors.LookUpEdit).FullName
                 DirectCast(ctrl, DevExpress.XtraEditors.LookUpEdit).Text = AssignValue(pNode("Text").FirstChild)
-                DirectCast(ctrl, DevExpress.XtraEditors.LookUpEdit).EditValue = AssignValue(pNode("EditValue").FirstChild)
+                If pNode("EditValue") IsNot Nothing Then
+                    DirectCast(ctrl, DevExpress.XtraEditors.LookUpEdit).EditValue = AssignValue(pNode("EditValue").FirstChild)
+                End If
             Case GetType(DevExpress.XtraEditors.DateEdit).FullName
                 DirectCast(ctrl, DevExpress.XtraEditors.DateEdit).EditValue = AssignValue(pNode("EditValue").FirstChild)
             Case GetType(DevExpress.XtraEditors.CheckEdit).FullName
@@ -370,7 +382,7 @@ Public Class CCMFormSerialise
                 lsVals = AssignValue(pNode("EditValue").FirstChild).ToString.Split(",")
                 For Each lval As String In lsVals
                     Try
-                        DirectCast(ctrl, DevExpress.XtraEditors.CheckedComboBoxEdit).Properties.Items(lval).CheckState = System.Windows.Forms.CheckState.Checked
+                        DirectCast(ctrl, DevExpress.XtraEditors.CheckedComboBoxEdit).Properties.Items(lval.Trim).CheckState = System.Windows.Forms.CheckState.Checked
                     Catch ex As Exception
 
                     End Try
@@ -378,7 +390,7 @@ Public Class CCMFormSerialise
                 Next
 
             ' The row file is read only when its recorded path is non-empty and the file exists.
-            Case GetType(DevExpress.XtraGrid.GridControl).FullName
+            Case GetType(DevExpress.XtraGrid.GridControl).FullName, GetType(CcmLDMasterGrid).FullName
                Dim lcGridDataPath As Object = AssignValue(pNode("GridDataPath").FirstChild)
                 If lcGridDataPath.Equals(String.Empty) Then Exit Sub
                 If Not File.Exists(lcGridDataPath) Then Exit Sub

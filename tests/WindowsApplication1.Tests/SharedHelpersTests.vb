@@ -108,4 +108,59 @@ Public Class SharedHelpersTests
             Assert.Equal("WIDE", shortcuts.LayoutName)
         End Using
     End Sub
+
+    ''' <summary>CCMFormSerialise, as the client master saves its screen and its tabs read it back: a look-up left empty
+    ''' (DBNull, so no EditValue is written) does not stop the restore of the controls after it.</summary>
+    <Fact>
+    Public Sub FormSerialiseRestoresPastAnEmptyLookUp()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "serialise-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Try
+            Using f As New Form
+                Dim look As New DevExpress.XtraEditors.LookUpEdit With {.Name = "leBranch"}
+                Dim text As New DevExpress.XtraEditors.TextEdit With {.Name = "ctxtName"}
+                f.Controls.Add(look)
+                f.Controls.Add(text)
+                look.EditValue = DBNull.Value
+                text.Text = "First Client"
+                WindowsApplication1.CCMFormSerialise.Serialise(f, folder, "1")
+                text.Text = ""
+                WindowsApplication1.CCMFormSerialise.DeSerialise(f, folder, "1")
+                Assert.Equal("First Client", text.Text)
+            End Using
+        Finally
+            ' Without MONO_IOMAP the class's "\Temp" folder is a name of its own beside the test's folder.
+            If IO.Directory.Exists(folder & "\Temp") Then IO.Directory.Delete(folder & "\Temp", True)
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    ''' <summary>CCMFormSerialise: a grid saved with rows and saved again empty under the same uid is left as it is on
+    ''' restore, not given the rows of the earlier save.</summary>
+    <Fact>
+    Public Sub FormSerialiseDoesNotRestoreAnEarlierSavesRows()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "serialise-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Try
+            Using f As New Form
+                Dim grid As New GridControl With {.Name = "grdBank"}
+                grid.MainView = New GridView(grid) With {.Name = "grvBank"}
+                f.Controls.Add(grid)
+                Dim rows As New DataTable("Bank")
+                rows.Columns.Add("CBANKCODE")
+                rows.Rows.Add("B001")
+                grid.DataSource = rows
+                WindowsApplication1.CCMFormSerialise.Serialise(f, folder, "1")
+                Dim empty = rows.Clone()
+                grid.DataSource = empty
+                WindowsApplication1.CCMFormSerialise.Serialise(f, folder, "1")
+                WindowsApplication1.CCMFormSerialise.DeSerialise(f, folder, "1")
+                Assert.Same(empty, grid.DataSource)
+            End Using
+        Finally
+            ' Without MONO_IOMAP the class's "\Temp" folder is a name of its own beside the test's folder.
+            If IO.Directory.Exists(folder & "\Temp") Then IO.Directory.Delete(folder & "\Temp", True)
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
