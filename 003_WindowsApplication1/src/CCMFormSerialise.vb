@@ -55,6 +55,7 @@ Public Class CCMFormSerialise
         ' Encoding.Default is the machine's ANSI code page, so text outside that code page may not
         ' round-trip. The declaration written next names that encoding for the reader.
         Dim logxml As New Xml.XmlTextWriter(FilePath & FileUid & mcSerialiseFileName, System.Text.Encoding.Default)
+        Try
         logxml.Formatting = Xml.Formatting.Indented
         logxml.WriteStartDocument() 'Writes a <?xml version="1.0"> declaration.
         logxml.WriteStartElement("Controls")
@@ -69,7 +70,9 @@ Public Class CCMFormSerialise
         logxml.WriteEndElement()        'Closes the open <Controls> element.
         logxml.WriteEndDocument()       'Closes the document.
         logxml.Flush()
+        Finally
         logxml.Close()
+        End Try
     End Sub
 
     Public Shared Sub MoveThroughControls(ByVal ctrl As Object, ByVal xmltxtWriter As Xml.XmlTextWriter)
@@ -100,6 +103,9 @@ Public Class CCMFormSerialise
 
     Private Shared Sub WriteCtrlValueForGridControl(ByVal gridCtrl As DevExpress.XtraGrid.GridControl)
 
+        If System.IO.File.Exists(FilePath & FileUid & gridCtrl.MainView.Name & ".xml") = True Then
+            System.IO.File.Delete(FilePath & FileUid & gridCtrl.MainView.Name & ".xml")
+        End If
         If gridCtrl.DataSource Is Nothing Then
             Exit Sub
         Else
@@ -123,8 +129,13 @@ Public Class CCMFormSerialise
         ' another DataSet. The copy also keeps the grid's bound table out of this DataSet.
         If gridCtrl.DataSource.GetType.Equals(GetType(System.Data.DataTable)) Then
             loDt = CType(gridCtrl.DataSource, System.Data.DataTable).Copy
-        ElseIf gridCtrl.DataSource.GetType.Equals(GetType(System.Data.DataView)) Or gridCtrl.DataSource.GetType.FullName.Equals("System.Data.DataViewManagerListItemTypeDescriptor") Then
+        ElseIf gridCtrl.DataSource.GetType.Equals(GetType(System.Data.DataView)) Then
             loDt = CType(gridCtrl.DataSource, System.Data.DataView).ToTable.Copy
+        ElseIf gridCtrl.DataSource.GetType.FullName.Equals("System.Data.DataViewManagerListItemTypeDescriptor") Then
+            loDt = CType(System.ComponentModel.TypeDescriptor.GetProperties(gridCtrl.DataSource)(gridCtrl.DataMember).GetValue(gridCtrl.DataSource), System.Data.DataView).ToTable.Copy
+        Else
+            loDt.Dispose()
+            Exit Sub
         End If
 
         Dim loDs As New DataSet
@@ -254,7 +265,7 @@ Public Class CCMFormSerialise
         If moReqTypeCtrls.Contains(ce.GetType) = False Then Exit Sub
 
         Select Case ce.GetType.FullName
-            Case GetType(DevExpress.XtraEditors.TextEdit).FullName, GetType(DevExpress.XtraEditors.LookUpEdit).FullName, GetType(DevExpress.XtraEditors.DateEdit).FullName, GetType(DevExpress.XtraEditors.CheckEdit).FullName, GetType(DevExpress.XtraEditors.SpinEdit).FullName, GetType(DevExpress.XtraEditors.ComboBoxEdit).FullName, GetType(DevExpress.XtraGrid.GridControl).FullName, GetType(DevExpress.XtraEditors.CheckedComboBoxEdit).FullName
+            Case GetType(DevExpress.XtraEditors.TextEdit).FullName, GetType(DevExpress.XtraEditors.LookUpEdit).FullName, GetType(DevExpress.XtraEditors.DateEdit).FullName, GetType(DevExpress.XtraEditors.CheckEdit).FullName, GetType(DevExpress.XtraEditors.SpinEdit).FullName, GetType(DevExpress.XtraEditors.ComboBoxEdit).FullName, GetType(DevExpress.XtraGrid.GridControl).FullName, GetType(DevExpress.XtraEditors.CheckedComboBoxEdit).FullName, GetType(CcmLDMasterGrid).FullName
                 moCtrls.Add(CType(ce, Control))
             Case GetType(DevExpress.XtraLayout.LayoutControl).FullName, GetType(DevExpress.XtraEditors.PanelControl).FullName, GetType(GroupBox).FullName, GetType(DevExpress.XtraTab.XtraTabControl).FullName, GetType(DevExpress.XtraTab.XtraTabPage).FullName
                 'Skip and do nothing, just go and move through each control one at a time
@@ -296,11 +307,11 @@ Public Class CCMFormSerialise
                 Dim laItem As String() = CType(GetNodeValue(node.Item("EditValue").FirstChild).ToString.Split(","c), String())
                 For Each ln As String In laItem
                     Try
-                        CType(ce, DevExpress.XtraEditors.CheckedComboBoxEdit).Properties.Items.Item(CObj(ln)).CheckState = CheckState.Checked
+                        CType(ce, DevExpress.XtraEditors.CheckedComboBoxEdit).Properties.Items.Item(CObj(ln.Trim)).CheckState = CheckState.Checked
                     Catch ex As Exception
                     End Try
                 Next
-            Case GetType(DevExpress.XtraGrid.GridControl).FullName
+            Case GetType(DevExpress.XtraGrid.GridControl).FullName, GetType(CcmLDMasterGrid).FullName
                 Dim ltemp1 As Object = GetNodeValue(node.Item("DataSource").FirstChild)
                 ' An empty DataSource element yields String.Empty from GetNodeValue.
                 If ltemp1.Equals(String.Empty) Then Exit Sub
@@ -334,7 +345,7 @@ Public Class CCMFormSerialise
         If node Is Nothing Then
             Return String.Empty
         End If
-        Return node.DecimalPlace
+        Return node.Value
     End Function
 
 End Class
