@@ -70,7 +70,7 @@ Public Class CCMRole
         ' Nothing is turned into an empty string so Replace can run. Single quotes are doubled so
         ' a name containing an apostrophe stays inside its SQL string literal.
         pcMenuName = If(pcMenuName Is Nothing, String.Empty, pcMenuName)
-        Dim lsql As String = fsGetMenuRolesList & pcMenuName.Replace("'", "''") & fsGetMenuRolesListExtendCondition & CStr(pnMenuIndex) & fsGetMenuRolesListUserCondition & gcUserId & fsGetMenuRolesListOrderBy
+        Dim lsql As String = fsGetMenuRolesList & pcMenuName.Replace("'", "''") & fsGetMenuRolesListExtendCondition & CStr(pnMenuIndex) & fsGetMenuRolesListUserCondition & Replace(CStr(gcUserId), "'", "''") & fsGetMenuRolesListOrderBy
 
         ' For this connection type only, a random number is appended and the whole statement is
         ' encrypted. The trace log records it both before and after encryption.
