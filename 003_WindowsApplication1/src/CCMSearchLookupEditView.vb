@@ -81,7 +81,7 @@ Public Class CCMSearchLookupEditView
             Return
         End If
         ' Only rows passing the current filter are marked "Y".
-        Dim alldrv = Me.CreateDataController.GetAllFilteredAndSortedRows()
+        Dim alldrv = Me.DataController.GetAllFilteredAndSortedRows()
         For Each drv As Object In alldrv
             drv(SelectColumnName) = "Y"
         Next
