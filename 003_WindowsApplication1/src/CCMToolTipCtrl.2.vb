@@ -4,6 +4,7 @@ Public Class CCMToolTipCtrl
     Inherits DevExpress.Utils.ToolTipController
 
     Private moImgList As ImageList
+    Private moDefaultIcon As Bitmap = SystemIcons.Information.ToBitmap()
 
 
     ''' <summary>
@@ -49,7 +50,7 @@ Public Class CCMToolTipCtrl
     Private Sub SetToolTipIcon(Optional pBitImage As Drawing.Bitmap = Nothing)
         ' The list always holds exactly one image, so ImageIndex 0 is always the icon passed last.
         Me.moImgList.Images.Clear()
-        Dim poBitmap As Bitmap = IIf(pBitImage Is Nothing, SystemIcons.Information.ToBitmap(), pBitImage)
+        Dim poBitmap As Bitmap = If(pBitImage, moDefaultIcon)
         Me.moImgList.Images.Add(poBitmap)
         Me.ImageIndex = 0
     End Sub
@@ -58,7 +59,7 @@ Public Class CCMToolTipCtrl
                            Optional pBitImage As Drawing.Bitmap = Nothing,
                            Optional PLocation As DevExpress.Utils.ToolTipLocation = DevExpress.Utils.ToolTipLocation.LeftBottom,
                            Optional pBFocusCtrl As Boolean = True)
-        Dim poBitmap As Bitmap = IIf(pBitImage Is Nothing, SystemIcons.Information.ToBitmap(), pBitImage)
+        Dim poBitmap As Bitmap = If(pBitImage, moDefaultIcon)
         Call SetToolTipIcon(poBitmap)
         Me.ShowHint(" " & pcMessage, pCtrl, PLocation)
         ' When pBFocusCtrl is True, pCtrl must be a Control; TryCast returns Nothing for anything
@@ -69,7 +70,7 @@ Public Class CCMToolTipCtrl
     Public Sub ShowToolTip(pcMessage As String, pLocationPt As Point,
                            Optional pBitImage As Drawing.Bitmap = Nothing)
 
-        Dim pobitmap As Bitmap = IIf(pBitImage Is Nothing, SystemIcons.Information.ToBitmap(), pBitImage)
+        Dim pobitmap As Bitmap = If(pBitImage, moDefaultIcon)
         Call SetToolTipIcon(pobitmap)
         Me.ShowHint(" " & pcMessage, pLocationPt)
     End Sub

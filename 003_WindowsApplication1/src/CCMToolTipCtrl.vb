@@ -14,6 +14,7 @@ Public Class CCMToolTipCtrl
 
 #Region "Declarations"
     Dim tipImages As ImageList
+    Dim defaultImage As Bitmap = SystemIcons.Information.ToBitmap
 
     Public Property Auto_PopupDisplayTime As Integer
     Public Property Close_OnClick As DefaultBoolean
@@ -59,7 +60,7 @@ Public Class CCMToolTipCtrl
     Private Sub SetImage(Optional ByVal image As Bitmap = Nothing)
 
         tipImages.Images.Clear()
-        Dim shownImage As Bitmap = IIf(image Is Nothing, System.Drawing.SystemIcons.Information.ToBitmap, image)
+        Dim shownImage As Bitmap = If(image, defaultImage)
         tipImages.Images.Add(shownImage)
         Me.ImageIndex = 0
 
@@ -68,7 +69,7 @@ Public Class CCMToolTipCtrl
     Shadows Sub ShowToolTip(ByVal pCtrl As Object, ByVal pcMessage As String, Optional ByVal pBitImage As Bitmap = Nothing, _
                             Optional ByVal PLocation As ToolTipLocation = ToolTipLocation.RightBottom, Optional ByVal pBFocusCtrl As Boolean = True)
 
-        Dim shownImage As Bitmap = IIf(pBitImage Is Nothing, System.Drawing.SystemIcons.Information.ToBitmap, pBitImage)
+        Dim shownImage As Bitmap = If(pBitImage, defaultImage)
         SetImage(shownImage)
         Me.ShowHint(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(5403) & pcMessage, pCtrl, PLocation)
         If pBFocusCtrl Then pCtrl.Focus()
@@ -77,7 +78,7 @@ Public Class CCMToolTipCtrl
 
     Shadows Sub ShowToolTip(ByVal pcMessage As String, ByVal pLocationPt As Point, Optional ByVal pBitImage As Bitmap = Nothing)
 
-        Dim shownImage As Bitmap = IIf(pBitImage Is Nothing, System.Drawing.SystemIcons.Information.ToBitmap, pBitImage)
+        Dim shownImage As Bitmap = If(pBitImage, defaultImage)
         SetImage(shownImage)
         Me.ShowHint(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(5403) & pcMessage, pLocationPt)
 
