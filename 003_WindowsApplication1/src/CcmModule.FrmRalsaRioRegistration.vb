@@ -177,6 +177,7 @@ Partial Public Class FrmRalsaRioRegistration
 
                 Dim lnFileNumber As Integer = 0
                 Dim loFileName As String = ""
+                actionlogVar = String.Empty
 
                 If lnFileCount = 1 Then
                     loFileName = lcFilePathwitMess
@@ -207,6 +208,7 @@ Partial Public Class FrmRalsaRioRegistration
                     ' If an exchange has no category, the whole export stops, including the
                     ' remaining exchanges and files.
                     If String.IsNullOrEmpty(lcCatType) Then
+                        WaitForm.Instance("StartProcess") = False
                         cnCommon.ShowMessage("", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Exclamation, Me)
                         Exit Sub
                     End If
@@ -249,7 +251,7 @@ Partial Public Class FrmRalsaRioRegistration
                         loFtpStatus = cnCommon.CheckFtpFile(lcFtpPath & lcIsefileName, lcIsefileName, Nothing)
                         If loFtpStatus Is Nothing Then
                             Common.Logger.WriteLog(Common.LogCategory.DEBUG, "")
-                        End If
+                        Else
                         Common.Logger.WriteLog(Common.LogCategory.DEBUG, "" & loFtpStatus.Item1)
                         Common.Logger.WriteLog(Common.LogCategory.DEBUG, "" & loFtpStatus.Item2)
                         If loFtpStatus.Item1 Then
@@ -260,11 +262,14 @@ Partial Public Class FrmRalsaRioRegistration
                                 Exit Sub
                             End If
                         End If
+                        End If
                     Catch ex As Exception
                         cnCommon.ErrorMsg(ex, Me)
                     End Try
 
                     Try
+                        lcresp_message = String.Empty
+                        ldtrejection = Nothing
                         Dim loParameters As New ArrayList
                         ' If the parameters cannot be built, the exchange is recorded as a
                         ' rejection under its Response file name and then skipped.
@@ -389,7 +394,7 @@ Partial Public Class FrmRalsaRioRegistration
 
                 ' Merge step. The first collected file keeps its header, and every other file is
                 ' appended without its first line.
-                If chkSingleFile.Checked Then
+                If chkSingleFile.Checked AndAlso Not String.IsNullOrEmpty(actionlogVar) Then
                     ' This removes the trailing ";" left by the collection loop, so Split does not
                     ' produce an empty name.
                     actionlogVar = actionlogVar.Substring(0, actionlogVar.Length - 1)
@@ -525,6 +530,7 @@ Partial Public Class FrmRalsaRioRegistration
 
             WaitForm.Instance("StartProcess") = False
         Catch ex As Exception
+            WaitForm.Instance("StartProcess") = False
             cnCommon.ErrorMsg(ex, Me)
         End Try
 
