@@ -174,6 +174,7 @@ Public Class ClsCDSLDebarredEntity_Helper
             moFrm.FindIndex(lcFindOnFieldList, (Nothing), True, True)
             lcSplitvalue = Nothing
         End If
+        mSearchfrm.Dispose()
     End Sub
 
     Friend Sub OnFind_Helper()
@@ -199,10 +200,11 @@ Public Class ClsCDSLDebarredEntity_Helper
         End With
         ' Element 0 of the ¥-split return is taken as the entity name.
         lcSplitvalue = Split(mSearchfrm.pcSearchRetString, "¥")
-        If lcSplitvalue.Count > 0 Then
+        If mSearchfrm.pcSearchRetString <> "" AndAlso lcSplitvalue.Count > 0 Then
             lcFindOnFieldList = String.Format("EntityName='{0}'", lcSplitvalue(0))
             moFrm.FindIndex(lcFindOnFieldList, (Nothing), True, False)
         End If
+        mSearchfrm.Dispose()
     End Sub
 
     ''' <summary>
