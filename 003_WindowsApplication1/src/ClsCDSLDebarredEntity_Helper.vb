@@ -64,7 +64,7 @@ Public Class ClsCDSLDebarredEntity_Helper
             lcQry = lcQry & "RECLAIM_DEMAT_PAC_DP AS RECLAIM_DEMAT_PAC_DP,XCL_CLOSE_DEMAT_PAC_DP AS XCL_CLOSE_DEMAT_PAC_DP,"
             lcQry = lcQry & "NON_CLEARING_NCL_DEMAT_PAC_DP AS NON_CLEARING_NCL_DEMAT_PAC_DP,DEMAT_SLB_PAC_DP AS DEMAT_SLB_PAC_DP,"
             lcQry = lcQry & "REMAT_SLB_PAC_DP AS REMAT_SLB_PAC_DP,DEMAT_ELB_PAC_DP AS DEMAT_ELB_PAC_DP,REMAT_ELB_PAC_DP AS REMAT_ELB_PAC_DP,"
-            lcQry = lcQry & "REMAT_CLOSE_OUT_PAC_DP AS REMAT_CLOSE_OUT_PAC_DP, MTF_PAC_DP AS MTF_PAC_DP "
+            lcQry = lcQry & "REMAT_CLOSE_OUT_PAC_DP AS REMAT_CLOSE_OUT_PAC_DP, MTF_PAC_DP AS MTF_PAC_DP,"
             lcQry = lcQry & "ADDRESS1 AS ADDRESS1,ADDRESS2 AS ADDRESS2,ADDRESS3 AS ADDRESS3,"
             lcQry = lcQry & ""
             lcQry = lcQry & "PINCODE AS PINCODE,PAN AS PAN,TELEPHONE1 AS TELEPHONE1,TELEPHONE2 AS TELEPHONE2,REMARK AS REMARK"
@@ -116,6 +116,7 @@ Public Class ClsCDSLDebarredEntity_Helper
             lcFindStr = String.Format("DEBARRED_CODE='{0}'", QuoteFilterValue(lcBrowseArry(1)))
             lFrmDebarredMast.FindIndex(lcFindStr, Nothing, True, True)
         End If
+        loBrowse.Dispose()
     End Sub
 
     ''' <summary>
@@ -143,7 +144,8 @@ Public Class ClsCDSLDebarredEntity_Helper
         ' Field 0 of the string returned by the search dialog is taken as the debarred code.
         lcSearchArray = Split(loSearch.pcSearchRetString, ConTextField, , CompareMethod.Text)
 
-        If lcSearchArray.Count > 0 Then lFrmDebarredMast.FindIndex(String.Format("DEBARRED_CODE='{0}'", QuoteFilterValue(lcSearchArray(0))), Nothing, True, False)
+        If lcSearchArray.Count > 0 AndAlso lcSearchArray(0) <> "" Then lFrmDebarredMast.FindIndex(String.Format("DEBARRED_CODE='{0}'", QuoteFilterValue(lcSearchArray(0))), Nothing, True, False)
+        loSearch.Dispose()
     End Sub
     ''' <summary>
     ''' Returns "" for Nothing. Otherwise it doubles each single quote for use inside a quoted
