@@ -67,7 +67,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
         Dim lcQuery As String
         Dim lcLinkName As String
         lcQuery = ""
-        ' This query always goes over cmcdsllink, whatever getLink returns.
+        ' This query goes over the link returned by getLink.
         lcQuery = " select tblnsdldpmaster.cdpid       as ""DPID""," & _
             " tblnsdldpmaster.cdpname     as ""Dp Name""," & _
             " tblnsdldpmaster.cdpaddress1 as ""Address1""," & _
@@ -78,7 +78,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
             " tblnsdldpmaster.cdpphone    as ""Phone""," & _
             " tblnsdldpmaster.cdpfax      as ""Fax""" & _
             " " & _
-            " from dpcdsl.tblnsdldpmaster@cmcdsllink "
+            " from dpcdsl.tblnsdldpmaster@" & getLink() & " "
 
         Dim mSearchfrm As FrmCommonBrowse
         Dim lcSplitvalue() As String
@@ -93,7 +93,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
         ' Element 0 of the comma-split return is used as DPID, so DPID must stay the first select
         ' column.
         lcSplitvalue = Split(mSearchfrm.pcBrowRetString, ",")
-        If lcSplitvalue.Count > 0 Then
+        If lcSplitvalue.Count > 0 AndAlso lcSplitvalue(0) <> "" Then
             lcFindOnFieldList = String.Format("DPID='{0}'", lcSplitvalue(0))
             moDepMaster.FindIndex(lcFindOnFieldList, (Nothing), True, True)
         End If
@@ -103,11 +103,11 @@ Public Class ClsCDSLDepositoryMaster_Helper
         Dim lcQuery As String
 
         lcQuery = ""
-        ' Like the browse query, this one is fixed to cmcdsllink.
+        ' Like the browse query, this one uses the link from getLink.
         lcQuery = " select tblnsdldpmaster.cdpid  as ""DPID""," &
                           " tblnsdldpmaster.cdpname     as ""DpName""" &
                           " " &
-                          " from dpcdsl.tblnsdldpmaster@cmcdsllink "
+                          " from dpcdsl.tblnsdldpmaster@" & getLink() & " "
 
 
         Dim mSearchfrm As frmCommonSearch
@@ -126,7 +126,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
         End With
 
         lcSplitvalue = Split(mSearchfrm.pcSearchRetString, "¥")
-        If lcSplitvalue.Count > 0 Then
+        If lcSplitvalue.Count > 0 AndAlso lcSplitvalue(0) <> "" Then
             lcFindOnFieldList = String.Format("DPID='{0}'", lcSplitvalue(0))
             moDepMaster.FindIndex(lcFindOnFieldList, (Nothing), True, False)
 
