@@ -65,16 +65,16 @@ Public Class ClsCDSLPromotersDefMaster_Helper
         Dim lcID As String
         Dim lcSplitvalue() As String
         Dim mSearchFrm As New FrmCommonBrowse
-        ' ClientBoId is selected first because element 0 of the comma-split return is used as the
-        ' BO id.
+        ' ClientBoId and ISINCode are selected first because elements 0 and 1 of the comma-split
+        ' return are used as the BO id and the ISIN code.
         lcQuery = lcQuery & " select  tblpromoters.cclientboid as ""ClientBoId"","
+        lcQuery = lcQuery & " tblpromoters.cisincode as ""ISINCode"","
         If GetLink() = "cmnsdllink" Then
             lcQuery = lcQuery & " tblcompany.cdpid     as ""Dp ID"","
         Else
             lcQuery = lcQuery & " tblcompany.ndpid     as ""Dp ID"","
         End If
-        lcQuery = lcQuery & " tblclmast.cclientname as ""ClientName"","
-        lcQuery = lcQuery & " tblpromoters.cisincode as ""ISINCode"""
+        lcQuery = lcQuery & " tblclmast.cclientname as ""ClientName"""
         lcQuery = lcQuery & " from tblpromoters@" & GetLink() & ",tblclmast@" & GetLink() & ",tblcompany@" & GetLink() & ""
         lcQuery = lcQuery & " where tblpromoters.nfirmnumber = tblclmast.nfirmnumber"
         lcQuery = lcQuery & " and tblpromoters.cclientboid=tblclmast.cclientboid"
@@ -82,12 +82,13 @@ Public Class ClsCDSLPromotersDefMaster_Helper
         With mSearchFrm
             .pcBrowFormCap = " Browse : Promoters Masters."
             .pcBrowQuery = lcQuery
+            .mbmultivalue = True
             .ShowDialog(moForm)
         End With
         lcSplitvalue = Split(mSearchFrm.pcBrowRetString, ",")
         If mSearchFrm.pcBrowRetString <> "" Then
             Dim qvr As String
-            qvr = String.Format("ClientBoId='{0}'", lcSplitvalue(0))
+            qvr = String.Format("ClientBoId='{0}' AND ISINCode='{1}'", lcSplitvalue(0), lcSplitvalue(1))
             moForm.FindIndex(qvr, (Nothing), True, True)
 
 

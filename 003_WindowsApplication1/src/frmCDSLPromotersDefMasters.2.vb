@@ -165,7 +165,7 @@ Public Class frmCDSLPromotersDefMasters
     Public Overrides Sub FocusRowChanged(ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Dim dr As DataRow = grVWAllData.GetFocusedDataRow
         Dim lcClientBoId As String = dr("ClientBoId").ToString
-        FindIndex(String.Format("ClientBoId ='{0}'", lcClientBoId), Nothing, True, True)
+        FindIndex(String.Format("ClientBoId ='{0}' AND ISINCode ='{1}'", lcClientBoId, dr("ISINCode").ToString), Nothing, True, True)
     End Sub
     Public Overrides Sub FillDNFillDisplay()
         ' The helper exists only after this runs. Find, browse and GetDisplayQuery all use it, so
