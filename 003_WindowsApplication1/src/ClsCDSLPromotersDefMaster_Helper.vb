@@ -103,7 +103,7 @@ Public Class ClsCDSLPromotersDefMaster_Helper
         lcQrystring &= " from " & IIf(pcClientConn() = gcFieldClientCd, " clients_firm_gui_" & pcClientConn() & " ", " clients_firm_gui_" & pcClientConn()) & " where DP_ID in (select DP_ID from " & IIf(pcClientConn() = gcFieldClientCd, "promoters_CDSL_extra_info_" & pcClientConn() & " ", "promoters_CDSL_extra_info_" & pcClientConn()) & ") and BO_ID in (select BO_ID from " & IIf(pcClientConn() = gcFieldClientCd, "promoters_CDSL_extra_info_" & pcClientConn() & " ", "promoters_CDSL_extra_info_" & pcClientConn()) & ") "
         lcQrystring &= " and DP_ID like '%' "
         lcQrystring &= " and BO_ID like '%' "
-        lcQrystring &= " order by DP_ID, BO_ID "
+        lcQrystring &= " order by DP_ID, BO_ID ) "
 
         If CommonClientCd = "150284" Then
             CommonSqlRandomValue = CStr(Rnd())
@@ -156,7 +156,7 @@ Public Class ClsCDSLPromotersDefMaster_Helper
         lcQrystring &= " from " & IIf(pcClientConn() = gcFieldClientCd, " clients_firm_gui_" & pcClientConn() & " ", " clients_firm_gui_" & pcClientConn()) & " where DP_ID in (select DP_ID from " & IIf(pcClientConn() = gcFieldClientCd, "promoters_CDSL_extra_info_" & pcClientConn() & " ", "promoters_CDSL_extra_info_" & pcClientConn()) & ") and BO_ID in (select BO_ID from " & IIf(pcClientConn() = gcFieldClientCd, "promoters_CDSL_extra_info_" & pcClientConn() & " ", "promoters_CDSL_extra_info_" & pcClientConn()) & ") "
         lcQrystring &= " and DP_ID like '%' "
         lcQrystring &= " and BO_ID like '%' "
-        lcQrystring &= " order by DP_ID, BO_ID "
+        lcQrystring &= " order by DP_ID, BO_ID ) "
 
         FrmFind.pcSearchFormCap = "Promoters - CDSL"
         FrmFind.SearchSQL = lcQrystring
