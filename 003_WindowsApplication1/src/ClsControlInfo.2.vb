@@ -110,7 +110,7 @@ Public Class ClsControlInfo : Inherits ClsControlInfoBase : Implements IDisposab
 
         ' Help is shown only when mCucat is U or I. Equals here is case-sensitive, so lower-case u
         ' or i do not match.
-        If (TryCast(ControlForm, FrmCore).mCucat.Equals("U") OrElse TryCast(ControlForm, FrmCore).mCucat.Equals("I")) Then
+        If TypeOf ControlForm Is FrmCore AndAlso (TryCast(ControlForm, FrmCore).mCucat.Equals("U") OrElse TryCast(ControlForm, FrmCore).mCucat.Equals("I")) Then
             Dim mItem = mCtrl.FirstOrDefault()
 
             If mItem Is Nothing Then
