@@ -66,8 +66,8 @@ Partial Public Class clsReport
                 lcSql = lcSql & "        tblldcldpbankaudit.dmoddate"
                 lcSql = lcSql & " from tblclmast,tblldcldpbankaudit,branch@cmldlink tbloldbranch,branch@cmldlink tblnewbranch,tblldcldpbank,branch@cmldlink tblbranch"
                 lcSql = lcSql & " where tblclmast.ncommonclientnumber=tblldcldpbankaudit.ncommonclientnumber"
-                lcSql = lcSql & "       and tblldcldpbankaudit.cfirmnumber=tbloldbranch.firmnumber"
-                lcSql = lcSql & "       and tblldcldpbankaudit.cfirmnumber=tblnewbranch.firmnumber"
+                lcSql = lcSql & "       and tblldcldpbankaudit.cfirmnumber=tbloldbranch.firmnumber(+)"
+                lcSql = lcSql & "       and tblldcldpbankaudit.cfirmnumber=tblnewbranch.firmnumber(+)"
                 lcSql = lcSql & "       and tblldcldpbankaudit.oldcbranchcode=tbloldbranch.branchcode(+)"
                 lcSql = lcSql & "       and tblldcldpbankaudit.newcbranchcode=tblnewbranch.branchcode(+)"
                 ' Branch moves count only when the branch code really changed and the old branch
@@ -91,17 +91,17 @@ Partial Public Class clsReport
                 lcSql = lcSql & "       and tblldcldpbank.cbranchcode=tblbranch.branchcode"
             Else
                 ' In this branch every subquery filters on the old state equal to p_State. The
-                ' state column therefore holds the state that was left.
+                ' state column holds the state that was moved to.
                 lcSql = lcSql & "select distinct tbldata.ncommonclientnumber,tblldcldetails.cowncode,Firm,cnewstate as newstate"
                 lcSql = lcSql & " from tblldcldetails,tblcldetails,"
-                lcSql = lcSql & " (select tblldcldetails.ncommonclientnumber,tblldcldetails.cfirmnumber as Firm,upper(Trim(tblcldetailsaudit.oldccorrosstate)) as cnewstate,"
+                lcSql = lcSql & " (select tblldcldetails.ncommonclientnumber,tblldcldetails.cfirmnumber as Firm,upper(Trim(tblcldetailsaudit.newccorrosstate)) as cnewstate,"
                 lcSql = lcSql & "         tblcldetailsaudit.dmoddate"
                 lcSql = lcSql & "  from tblldcldetails,tblcldetailsaudit"
                 lcSql = lcSql & "  where tblldcldetails.ncommonclientnumber=tblcldetailsaudit.ncommonclientnumber"
                 lcSql = lcSql & "        and (nvl(upper(Trim(tblcldetailsaudit.oldccorrosstate)),' ')!=nvl(upper(Trim(tblcldetailsaudit.newccorrosstate)),' ')"
                 lcSql = lcSql & "        and nvl(upper(Trim(tblcldetailsaudit.oldccorrosstate)),' ')='" + Replace(p_State, "'", "''") + "')"
                 lcSql = lcSql & "  union all"
-                lcSql = lcSql & "  select tblldcldetails.ncommonclientnumber,tblldcldetails.cfirmnumber as Firm,upper(Trim(tblcldetailsaudit.oldcclientstate)) as cnewstate,"
+                lcSql = lcSql & "  select tblldcldetails.ncommonclientnumber,tblldcldetails.cfirmnumber as Firm,upper(Trim(tblcldetailsaudit.newcclientstate)) as cnewstate,"
                 lcSql = lcSql & "         tblcldetailsaudit.dmoddate"
                 lcSql = lcSql & "  from tblldcldetails,tblcldetailsaudit,tblcldetails"
                 lcSql = lcSql & "  where tblldcldetails.ncommonclientnumber=tblcldetailsaudit.ncommonclientnumber"
@@ -110,12 +110,12 @@ Partial Public Class clsReport
                 lcSql = lcSql & "        and nvl(upper(Trim(tblcldetailsaudit.oldcclientstate)),' ')='" + Replace(p_State, "'", "''") + "')"
                 lcSql = lcSql & "        and nvl(upper(Trim(tblcldetails.ccorrosstate)),' ')=' ' "
                 lcSql = lcSql & "  union all"
-                lcSql = lcSql & "  select tblclmast.ncommonclientnumber,tblldcldpbankaudit.cfirmnumber as Firm,upper(Trim(tbloldbranch.cstate)) as cnewstate,"
+                lcSql = lcSql & "  select tblclmast.ncommonclientnumber,tblldcldpbankaudit.cfirmnumber as Firm,upper(Trim(tblnewbranch.cstate)) as cnewstate,"
                 lcSql = lcSql & "  tblldcldpbankaudit.dmoddate"
                 lcSql = lcSql & "  from tblclmast,tblldcldpbankaudit,branch@cmldlink tbloldbranch,branch@cmldlink tblnewbranch"
                 lcSql = lcSql & "  where tblclmast.ncommonclientnumber=tblldcldpbankaudit.ncommonclientnumber"
                 lcSql = lcSql & "        and tblldcldpbankaudit.cfirmnumber=tbloldbranch.firmnumber"
-                lcSql = lcSql & "        and tblldcldpbankaudit.cfirmnumber=tblnewbranch.firmnumber"
+                lcSql = lcSql & "        and tblldcldpbankaudit.cfirmnumber=tblnewbranch.firmnumber(+)"
                 lcSql = lcSql & "        and tblldcldpbankaudit.oldcbranchcode=tbloldbranch.branchcode(+)"
                 lcSql = lcSql & "        and tblldcldpbankaudit.newcbranchcode=tblnewbranch.branchcode(+)"
                 lcSql = lcSql & "        and nvl(upper(Trim(tblldcldpbankaudit.oldcbranchcode)),' ')!=nvl(upper(Trim(tblldcldpbankaudit.newcbranchcode)),' ')"
@@ -143,7 +143,7 @@ Partial Public Class clsReport
 
             ' An empty result still returns the empty table after telling the user, with the flag
             ' False.
-            If lodata.Rows.Count <= 0 Then
+            If lodata IsNot Nothing AndAlso lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 l_bRecordFound = False
             End If
@@ -203,7 +203,7 @@ Partial Public Class clsReport
                 l_bRecordFound = False
             End If
 
-            If lodata.Rows.Count <= 0 Then
+            If lodata IsNot Nothing AndAlso lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 l_bRecordFound = False
             End If
