@@ -103,6 +103,7 @@ Friend Class CourierIntroMaster_Helper
         End With
 
         Dim lcSplitstr() As String = Split(loSearch.pcSearchRetString, "¥")
+        loSearch.Dispose()
 
         If lcSplitstr.Count > 1 Then
             Dim lcFindCriteria As String = String.Format("CODE='{0}'", lcSplitstr(1))
@@ -135,10 +136,11 @@ Friend Class CourierIntroMaster_Helper
             .mbmultivalue = True
             .ShowDialog(moCourIntroAnalyst)
 
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then .Dispose() : Exit Sub
         End With
 
         laArr = Split(loBrowse.pcBrowRetString, ",")
+        loBrowse.Dispose()
 
         If laArr.Count > 1 Then
             Dim lcFindCriteria As String = String.Format("CODE='{0}'", laArr(1))
