@@ -272,10 +272,8 @@ Public Class CryptingEngine
         Dim slen As Long = strData.Length
 
         Try
-            While slen >= lilen
-                csDecrypt.Write(btInput, 0, btInput.Length)
-                lilen = msDecrypt.Length + Convert.ToUInt32(btInput.Length / desEncrypt.BlockSize * desEncrypt.BlockSize)
-            End While
+            csDecrypt.Write(btInput, 0, btInput.Length)
+            csDecrypt.FlushFinalBlock()
 
             Dim arLength As New ASCIIEncoding()
             lcFinalString = arLength.GetString(msDecrypt.GetBuffer(), 0, CInt(msDecrypt.Length))
