@@ -8,8 +8,8 @@ Public Class CryptingEngine
     Private sharedKey As String
 
     ' Key ' IV '
-    Public Shared m_Key(7) As Byte
-    Public Shared m_IV(7) As Byte
+    Public Shared m_Key(15) As Byte
+    Public Shared m_IV(15) As Byte
 
     Public Sub New()
         privateKey = "S0FUV2WHKNSMDX4XGFYS"
@@ -163,7 +163,7 @@ Public Class CryptingEngine
         Next
 
         Dim result As String = EncryptDataWithUTF8(ImplementedValue, toEncrypt)
-        EncryptData = result
+        EncryptData = DateValue + result
     End Function
 
     Public Shared Function DecryptData(ByVal EnteredValue As String) As String
@@ -175,7 +175,8 @@ Public Class CryptingEngine
         toDecrypt = EnteredValue.Trim
 
         DateTimeValue = System.DateTime.Now
-        DateValue = DateTimeValue.ToString("yyyyMMddHHmmssffff")
+        DateValue = toDecrypt.Substring(0, 18)
+        toDecrypt = toDecrypt.Substring(18)
         ImplementedValue = ""
         tempValue = "5824018926571573"
         ' Encryption of date time
@@ -237,10 +238,8 @@ Public Class CryptingEngine
         Dim cipher_offset As Long = 0
         Dim cipher_len As Long = cipherText.Length
         Try
-            Do While cipher_len >= cipher_offset
-                m_CryptoStream.Write(cipher, 0, cipher.Length)
-                cipher_offset = m_OutStream.Length + Convert.ToUInt32(cipher.Length / m_Algorithm.BlockSize * m_Algorithm.BlockSize)
-            Loop
+            m_CryptoStream.Write(cipher, 0, cipher.Length)
+            m_CryptoStream.FlushFinalBlock()
 
             Dim c_Txt As Byte() = m_OutStream.GetBuffer()
             Dim testEnc As ASCIIEncoding = New ASCIIEncoding
@@ -268,12 +267,12 @@ Public Class CryptingEngine
 
             hash = SHA_1.ComputeHash(c_Key)
 
-            For iCount As Integer = 0 To 7
+            For iCount As Integer = 0 To 15
                 m_Key(iCount) = hash(iCount)
             Next
 
-            For iCount As Integer = 8 To 15
-                m_IV(iCount - 8) = hash(iCount)
+            For iCount As Integer = 16 To 31
+                m_IV(iCount - 16) = hash(iCount)
             Next
             Return True
         Catch
