@@ -26,7 +26,7 @@ Public Class EnableDisableClientMaster
         If TypeOf layGrp Is TabbedControlGroup Then
             For Each subGr As LayoutControlGroup In CType(layGrp, TabbedControlGroup).TabPages
                 Dim Codes = From item As BaseLayoutItem In subGr.Items
-                            Where TypeOf item Is LayoutControlGroup
+                            Where TypeOf item Is LayoutControlGroup OrElse TypeOf item Is TabbedControlGroup
                             Select item
 
                 For Each code As BaseLayoutItem In Codes
@@ -43,7 +43,7 @@ Public Class EnableDisableClientMaster
             Next
         ElseIf TypeOf layGrp Is LayoutControlGroup Then
             Dim Codes = From item As BaseLayoutItem In DirectCast(layGrp, LayoutControlGroup).Items
-                        Where TypeOf item Is LayoutControlGroup
+                        Where TypeOf item Is LayoutControlGroup OrElse TypeOf item Is TabbedControlGroup
                         Select item
 
             For Each code As BaseLayoutItem In Codes
@@ -93,9 +93,9 @@ Public Class EnableDisableClientMaster
             ctrl.Enabled = Enable
         Next
         For Each ctrl As Control In ctrlGridView
-            ' Each grid's MainView must be a GridView. Any other view makes the cast Nothing and
-            ' this line throws.
-            TryCast(TryCast(ctrl, DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView).OptionsBehavior.Editable = Enable
+            ' Each grid's MainView must be a column view (grid, card or layout view). Any other view
+            ' makes the cast Nothing and this line throws.
+            TryCast(TryCast(ctrl, DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Base.ColumnView).OptionsBehavior.Editable = Enable
         Next
         layControl.EndUpdate()
 
@@ -116,7 +116,7 @@ Public Class EnableDisableClientMaster
                     For Each obreadonlymain As Object In gr.Items
                         If TypeOf obreadonlymain Is LayoutControlGroup Then
                             For Each obreadonly As Object In obreadonlymain.items
-                                If Not TypeOf obreadonly Is EmptySpaceItem Then
+                                If Not TypeOf obreadonly Is EmptySpaceItem AndAlso TypeOf obreadonly Is LayoutControlItem AndAlso obreadonly.control IsNot Nothing Then
                                     ' Matches the runtime type name, not the type, so subclasses
                                     ' of these editors are skipped. Option Compare Text makes the
                                     ' match case-insensitive.
@@ -133,7 +133,7 @@ Public Class EnableDisableClientMaster
                                     For Each obreadonlysub As Object In TabMain.items
                                         If TypeOf obreadonlysub Is LayoutControlGroup Then
                                             For Each obreadonly As Object In obreadonlysub.items
-                                                If Not TypeOf obreadonly Is EmptySpaceItem Then
+                                                If Not TypeOf obreadonly Is EmptySpaceItem AndAlso TypeOf obreadonly Is LayoutControlItem AndAlso obreadonly.control IsNot Nothing Then
                                                     Select Case obreadonly.control.GetType().Name
                                                         Case "TextEdit", "DateEdit", "LookUpEdit"
                                                             obreadonly.control.Enabled = Enable
@@ -155,7 +155,7 @@ Public Class EnableDisableClientMaster
                                 For Each obreadonlymain As Object In subain.items
                                     If TypeOf obreadonlymain Is LayoutControlGroup Then
                                         For Each obreadonly As Object In obreadonlymain.items
-                                            If Not TypeOf obreadonly Is EmptySpaceItem Then
+                                            If Not TypeOf obreadonly Is EmptySpaceItem AndAlso TypeOf obreadonly Is LayoutControlItem AndAlso obreadonly.control IsNot Nothing Then
                                                 Select Case obreadonly.control.GetType().Name
                                                     Case "TextEdit", "DateEdit", "LookUpEdit"
                                                         obreadonly.control.Enabled = Enable
@@ -166,7 +166,7 @@ Public Class EnableDisableClientMaster
                                     Else
                                         ' Direct children of a tab's group are handled here,
                                         ' besides those of its nested groups.
-                                        If Not TypeOf obreadonlymain Is EmptySpaceItem Then
+                                        If Not TypeOf obreadonlymain Is EmptySpaceItem AndAlso TypeOf obreadonlymain Is LayoutControlItem AndAlso obreadonlymain.control IsNot Nothing Then
                                             Select Case obreadonlymain.control.GetType().Name
                                                 Case "TextEdit", "DateEdit", "LookUpEdit"
                                                     obreadonlymain.control.Enabled = Enable
