@@ -8,9 +8,9 @@ Public Class EnableDisableClientMaster
     Public Shared LstOfControls As List(Of Control)
 
     ''' <summary>
-    ''' Walks a layout tree and collects its hosted controls. Tab pages and nested
-    ''' LayoutControlGroups are visited recursively, but a TabbedControlGroup sitting inside a group
-    ''' is not visited. A control reachable from two passed elements is added twice, which only sets
+    ''' Walks a layout tree and collects its hosted controls. Tab pages, nested LayoutControlGroups
+    ''' and TabbedControlGroups inside a group are visited recursively; a TabbedControlGroup on a tab
+    ''' page is not visited. A control reachable from two passed elements is added twice, which only sets
     ''' the same value twice.
     ''' </summary>
     Public Shared Sub AddControls(ByRef layGrp As Object)
@@ -32,7 +32,7 @@ Public Class EnableDisableClientMaster
             Next LayCntrlGrp
 
         ElseIf (TypeOf (layGrp) Is DevExpress.XtraLayout.LayoutControlGroup) Then
-            Dim objs = From b As DevExpress.XtraLayout.BaseLayoutItem In CType(layGrp, DevExpress.XtraLayout.LayoutControlGroup).Items Where TypeOf CType(b, DevExpress.XtraLayout.BaseLayoutItem) Is DevExpress.XtraLayout.LayoutControlGroup Select CType(b, DevExpress.XtraLayout.BaseLayoutItem)
+            Dim objs = From b As DevExpress.XtraLayout.BaseLayoutItem In CType(layGrp, DevExpress.XtraLayout.LayoutControlGroup).Items Where TypeOf CType(b, DevExpress.XtraLayout.BaseLayoutItem) Is DevExpress.XtraLayout.LayoutControlGroup OrElse TypeOf CType(b, DevExpress.XtraLayout.BaseLayoutItem) Is DevExpress.XtraLayout.TabbedControlGroup Select CType(b, DevExpress.XtraLayout.BaseLayoutItem)
             For Each ss As DevExpress.XtraLayout.BaseLayoutItem In objs
                 AddControls(ss)
             Next ss
@@ -51,12 +51,12 @@ Public Class EnableDisableClientMaster
 
     End Sub
     ''' <summary>
-    ''' BeginUpdate here pairs with the final EndUpdate; an exception before it leaves the layout in
-    ''' update mode.
+    ''' BeginUpdate here pairs with the final EndUpdate, which also runs when an exception occurs.
     ''' </summary>
     Public Shared Sub EnableDisable(ByRef layControl As DevExpress.XtraLayout.LayoutControl, ByRef LayControls As Object(), Enable As Boolean)
         layControl.BeginUpdate()
         LstOfControls = New List(Of Control)
+        Try
 
         For Each layControlgrp As Object In LayControls
             AddControls(layControlgrp)
@@ -70,20 +70,25 @@ Public Class EnableDisableClientMaster
         ' A nested BeginUpdate that needs its own EndUpdate; the layout only redraws after the
         ' outer EndUpdate at the end.
         layControl.BeginUpdate()
+        Try
         For Each O As Control In allOthers
             O.Enabled = Enable
         Next
         For Each O1 As Control In allGrids
-            ' Grids stay enabled so they can still scroll; only editing is switched. A MainView
-            ' that is not a GridView throws InvalidCastException, and nothing here catches it.
-            CType(CType(CType(O1, Object), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView).OptionsBehavior.Editable = Enable
+            ' Grids stay enabled so they can still scroll; only editing is switched. Any
+            ' ColumnView-based MainView (grid, card or layout view) is handled.
+            CType(CType(CType(O1, Object), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Base.ColumnView).OptionsBehavior.Editable = Enable
         Next
 
+        Finally
         layControl.EndUpdate()
+        End Try
+        Finally
         LstOfControls.Clear()
         ' Releases the shared field so it holds no control references between calls.
         LstOfControls = Nothing
         layControl.EndUpdate()
+        End Try
     End Sub
 
     ''' <summary>
@@ -101,12 +106,11 @@ Public Class EnableDisableClientMaster
                     For Each LayCntrlGrp As Object In element.Items
                         If TypeOf LayCntrlGrp Is DevExpress.XtraLayout.LayoutControlGroup Then
                             For Each k As Object In LayCntrlGrp.Items
-                                If TypeOf (k) Is DevExpress.XtraLayout.EmptySpaceItem Then
+                                If Not TypeOf (k) Is DevExpress.XtraLayout.LayoutControlItem OrElse k.Control Is Nothing Then
                                     Continue For
                                 Else
                                     ' Option Compare Text makes this name match case-insensitive.
-                                    ' An item other than EmptySpaceItem with no Control throws
-                                    ' here and ends the whole pass.
+                                    ' Items with no hosted control are skipped above.
                                     Select Case k.Control.GetType().Name
                                         Case "LookUpEditLayoutControlItem", "ComboBoxLayoutControlItem", "TextEditLayoutControlItem"
                                             k.Control.ContentVisible = Enable
@@ -120,7 +124,7 @@ Public Class EnableDisableClientMaster
                                     For Each LayCntrlGrp1 As Object In tabpage.Items
                                         If TypeOf LayCntrlGrp1 Is DevExpress.XtraLayout.LayoutControlGroup Then
                                             For Each G As Object In LayCntrlGrp1.Items
-                                                If TypeOf (G) Is DevExpress.XtraLayout.EmptySpaceItem Then
+                                                If Not TypeOf (G) Is DevExpress.XtraLayout.LayoutControlItem OrElse G.Control Is Nothing Then
                                                     Continue For
                                                 Else
                                                     Select Case G.Control.GetType().Name
@@ -146,7 +150,7 @@ Public Class EnableDisableClientMaster
                                 For Each k As Object In LayCntrlGrp.Items
                                     If TypeOf k Is DevExpress.XtraLayout.LayoutControlGroup Then
                                         For Each G As Object In k.Items
-                                            If TypeOf (G) Is DevExpress.XtraLayout.EmptySpaceItem Then
+                                            If Not TypeOf (G) Is DevExpress.XtraLayout.LayoutControlItem OrElse G.Control Is Nothing Then
                                                 Continue For
                                             Else
                                                 Select Case G.Control.GetType().Name
@@ -157,7 +161,7 @@ Public Class EnableDisableClientMaster
                                             End If
                                         Next
                                     Else
-                                        If TypeOf (k) Is DevExpress.XtraLayout.EmptySpaceItem Then
+                                        If Not TypeOf (k) Is DevExpress.XtraLayout.LayoutControlItem OrElse k.Control Is Nothing Then
                                             Continue For
                                         Else
                                             Select Case k.Control.GetType().Name
