@@ -32,10 +32,10 @@ Module Errormanager
                         Case "ORA-00001"
                             mcErrorDescription = "P"
                             Dim mIndex As Integer
-                            ' The name is read from character 42 of the message up to the next
-                            ' ")". A message shorter than 42 characters, or one with no ")" after
+                            ' The name is read from just after the "." that follows "(" up to the
+                            ' next ")". A message with no "(", or one with no ")" after
                             ' that point, throws, and the Catch handles it.
-                            Dim mTemp As String = cErrorDesc.Substring(42)
+                            Dim mTemp As String = cErrorDesc.Substring(cErrorDesc.IndexOf(".", cErrorDesc.IndexOf("(")) + 1)
                             Dim mTableName As String
                             ' InStr is 1-based and returns 0 when nothing is found, hence the "-
                             ' 1". For example, "CLIENTDETAILS_1) violated" gives mIndex = 16 and
@@ -85,7 +85,7 @@ Module Errormanager
                             DevExpress.XtraEditors.XtraMessageBox.Show(cErrorDesc, "ZENSATRO -  Application Error")
                         Case "ORA-02290"
                             Dim mIndex As Integer
-                            Dim mTemp As String = cErrorDesc.Substring(42)
+                            Dim mTemp As String = cErrorDesc.Substring(cErrorDesc.IndexOf(".", cErrorDesc.IndexOf("(")) + 1)
                             Dim mConstraintName As String
                             mIndex = InStr(mTemp, ")", CompareMethod.Text)
                             mConstraintName = mTemp.Substring(0, mIndex - 1)
@@ -306,12 +306,12 @@ Module Errormanager
                             Dim cCaption As String
                             ' The column-length text is cut out of a layout like
                             ' "SCHEMA"."TABLE"."COLUMN" (… maximum: N). cStart is the first
-                            ' quote-dot-quote pair found from index 46 on, and it is taken as the
+                            ' quote-dot-quote pair found after the first pair, and it is taken as the
                             ' one before the column. The table name is whatever lies between the
                             ' first pair plus 3 and cStart. If any search returns -1, Substring
                             ' throws and control goes to the Catch. In that case the user sees no
                             ' box and nothing is stored.
-                            cStart = cErrorDesc.IndexOf("""" + "." + """", 46)
+                            cStart = cErrorDesc.IndexOf("""" + "." + """", cErrorDesc.IndexOf("""" + "." + """", 0) + 3)
                             cTable = cErrorDesc.Substring(cErrorDesc.IndexOf("""" + "." + """", 0) + 3, cStart - (cErrorDesc.IndexOf("""" + "." + """", 0) + 3))
                             ' cLength is one more than the column name's length, so the Substring
                             ' below subtracts 1. For example, with cStart = 60 and the column
@@ -367,6 +367,7 @@ Module Errormanager
                             Dim customerrorDesc As String() = cErrorDesc.Split(New Char() {vbLf})
                             cErrorDesc = customerrorDesc(1).Replace("insufficient privilege", "You do not have rights").Replace("PLS-00904", " ")
                             cErrorDesc = cErrorDesc.Replace("Object", "Procedure")
+                            DevExpress.XtraEditors.XtraMessageBox.Show(cErrorDesc, "ZENSATRO -  Application Error")
                         Case "ORA-00904"
                             cErrorDesc = "Invalid table structure or you do not have rights to access it"
                             DevExpress.XtraEditors.XtraMessageBox.Show(cErrorDesc, "Client Master Save")
@@ -512,6 +513,7 @@ Module Errormanager
         Logger.WriteErrorLog(New ServiceError(pcErrorDesc, cLineNumber, cSubRoutine, cFormName, gcUserId, errorStackTrace))
 
         gccmcon = New OracleConnection(gCcmconnstring)
+        Try
         gccmcon.Open()
 
         lnResult = 0
@@ -536,6 +538,10 @@ Module Errormanager
         cccmcom.Parameters.Add("pDbString", gcDataString(0))
         cccmcom.Parameters.Add("pVersionNo", gcVersionNumber)
         lnResult = cccmcom.ExecuteNonQuery()
+        Finally
+            If Not (cccmcom Is Nothing) Then cccmcom.Dispose()
+            gccmcon.Dispose()
+        End Try
 
     End Sub
     ''' <summary>
