@@ -51,7 +51,7 @@ Partial Public Class FrmCyteVoforInstclient
 
             ' An empty ccboclient still splits into one empty element. The loop then runs once and
             ' treats it as a client without its own rates.
-            Client = Split(ccboclient.Text, Chr(44))
+            Client = Array.ConvertAll(Of String, String)(Split(ccboclient.Text, Chr(44)), Function(s) Trim(s))
             For iClient As Integer = 0 To Client.Length - 1
                 ' With empty client text the own-rate lookup is skipped and the default-slab path
                 ' is taken.
@@ -59,7 +59,7 @@ Partial Public Class FrmCyteVoforInstclient
                     qrystr = ""
                     qrystr += "SELECT * FROM ACCOUNTS_BROKERAGE"
                     ' This lookup alone decides whether the client has its own rates. It matches
-                    ' RRM_CLIENT_CODE against the code exactly as split, without trimming.
+                    ' RRM_CLIENT_CODE against the code as split and trimmed.
                     qrystr = qrystr & " WHERE RRM_CLIENT_CODE ='" & EscapeSqlValue(Client(iClient)) & "'"
                     qrystr = qrystr & " AND RRM_FIRMNO='" & EscapeSqlValue(ccboFirmnumber.Text) & "'"
                     ' On Oracle the query gets a trailing SQL comment holding a fresh Rnd() value,
@@ -152,7 +152,7 @@ Partial Public Class FrmCyteVoforInstclient
                     insertQry = insertQry & " AND RRM_FIRMNO='" & EscapeSqlValue(ccboFirmnumber.Text) & "'"
                     insertQry = insertQry & " AND RRM_FIRMNO='" & EscapeSqlValue(ccboFirmnumber.Text) & "'"
                 End If
-                If CommonVariables.DBType = "ORACLE" Then
+                If CommonVariables.DBType = "ORACLE" AndAlso iClient = Client.Length - 1 Then
                     CommonVariables.SqlNonce = CStr(Rnd())
                     insertQry = insertQry & " --" & CommonVariables.SqlNonce
                     CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Query, "Query:" & insertQry)
@@ -308,7 +308,7 @@ Partial Public Class FrmCyteVoforInstclient
             If Not dtclientbrokeragecode Is Nothing Then
                 If dtclientbrokeragecode.Rows.Count > 0 Then
                     grconlddeliverybrokerage.DataSource = dtclientbrokeragecode.DefaultView
-                    CommonVariables.FormatGridColumns(grvwextrabrokerage)
+                    CommonVariables.FormatGridColumns(grvwlddeliverybrokerage)
                 End If
 
             End If
@@ -326,7 +326,7 @@ Partial Public Class FrmCyteVoforInstclient
             If Not dtclientbrokeragecode Is Nothing Then
                 If dtclientbrokeragecode.Rows.Count > 0 Then
                     grconldturnoverbrokerage.DataSource = dtclientbrokeragecode.DefaultView
-                    CommonVariables.FormatGridColumns(grvwextrabrokerage)
+                    CommonVariables.FormatGridColumns(grvwldturnoverbrokerage)
                 End If
 
             End If
@@ -345,7 +345,7 @@ Partial Public Class FrmCyteVoforInstclient
             If Not dtclientbrokeragecode Is Nothing Then
                 If dtclientbrokeragecode.Rows.Count > 0 Then
                     grconldcarryforwardbrokerage.DataSource = dtclientbrokeragecode.DefaultView
-                    CommonVariables.FormatGridColumns(grvwextrabrokerage)
+                    CommonVariables.FormatGridColumns(grvwldcarryforbrokerage)
                 End If
 
             End If
@@ -358,7 +358,7 @@ Partial Public Class FrmCyteVoforInstclient
             If Regex.IsMatch(ex.StackTrace, "line\s\d+", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 ' A match at index 0 is not used.
                 If Val(Regex.Match(ex.StackTrace, "line\s\d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    stackIndex = ex.StackTrace.Substring((Regex.Match(ex.StackTrace, "line\s\d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    stackIndex = CInt(Regex.Match(ex.StackTrace, "line\s\d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Value.Substring(5))
                 End If
             End If
             Dim r As DialogResult = XtraMessageBox.Show(Me, "Error in Inter branch must agree saving" & ex.Message & "in method..MethodName=[" & System.Reflection.MethodBase.GetCurrentMethod().Name & "]...at line no=" & stackIndex, "CRM")
