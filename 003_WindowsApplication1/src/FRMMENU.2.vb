@@ -73,10 +73,10 @@ Partial Public Class frmMenu
         oArrAl.Add("User" & vbTab & "LogInDateNTime" & vbTab & "LogInStatus" & vbTab & "LogOutDateNTime" & gsLoginName)
         Dim orsData = CallVBCSDataLoadDataSet("dlgParam", oArrAl, gsLoginName, gsCompanyCode, gRsCompany(0), 1)
 
-        ' Fields are refreshed only when the result has more than two rows and this cell reads "S"
+        ' Fields are refreshed only when the result has more than four rows and this cell reads "S"
         ' or "Success". Otherwise the properties keep their earlier values, which may still be
         ' empty.
-        If orsData.RowCount > 2 AndAlso (orsData.Item(0, 2) = "S" Or orsData.Item(0, 2) = "Success") Then
+        If orsData.RowCount > 4 AndAlso (orsData.Item(0, 2) = "S" Or orsData.Item(0, 2) = "Success") Then
             Dim oColumn = orsData.GetColumn("User")
             msLogInName = IIf(oColumn(2).Value.Equals(String.Empty), CommonConstants.DOUBLE_HYPHEN, oColumn(2).Value)
             msLogOffName = IIf(oColumn(1).Value.Equals(String.Empty), CommonConstants.DOUBLE_HYPHEN, oColumn(1).Value)
