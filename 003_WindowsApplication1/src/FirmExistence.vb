@@ -105,7 +105,8 @@ Public Class FirmExistence
         Dim lcCodeList As String = Me.GetFirmNumber_Brok
 
         Dim lcSQL As String = "SELECT DY_SCRIP_CODE 'Code', DY_SCRIP_NAME 'Name', DY_SOCIETY_CODE from TA_CPT_SCRIP where DY_SOCIETY_CODE in (" & lcCodeList & ") and " &
-        lcCodeList.Split(",").Count().ToString
+        "DY_SCRIP_CODE in (SELECT DY_SCRIP_CODE from TA_CPT_SCRIP where DY_SOCIETY_CODE in (" & lcCodeList & ") group by DY_SCRIP_CODE having count(distinct DY_SOCIETY_CODE) = " &
+        lcCodeList.Split(",").Count().ToString & ")"
 
         Dim lcClientSearch As New frmCommonSearch
         lcClientSearch.pcSearchFormCap = "Rechercher Scrip"
