@@ -22,6 +22,8 @@ Public Class FirmGridLayout
         Dim cLayout As String = CStr(moFrmDpBase.GetProperValue(FORM_FIELD_NAME, GRID_NAME, GRID_NAME))
         ' Bytes use the system ANSI code page.
         Dim byteData As Byte() = System.Text.Encoding.Default.GetBytes(cLayout)
+        moLayoutMemoryStream.SetLength(0)
+        moLayoutMemoryStream.Position = 0
         moLayoutMemoryStream.Write(byteData, 0, byteData.Length)
         moLayoutMemoryStream.Position = 0
 
