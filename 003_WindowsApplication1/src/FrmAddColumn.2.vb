@@ -55,7 +55,7 @@ Public Class FrmAddColumn
             Dim nLinenumber As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    nLinenumber = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    nLinenumber = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & _
@@ -150,7 +150,7 @@ Public Class FrmAddColumn
             Dim nLinenumber As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    nLinenumber = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    nLinenumber = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & _
@@ -189,7 +189,7 @@ Public Class FrmAddColumn
             nArrayList.Add("IcColumnname¥I¥C¥" + cBoColumnName.Text.ToUpper)
             nArrayList.Add("IcColumncaption¥I¥C¥" + cTxtCaption.Text)
             ' The trailing space means a blank expression is sent as one space.
-            nArrayList.Add("IcColumnexpression¥I¥C¥" + mcExpression.Trim + " ")
+            nArrayList.Add("IcColumnexpression¥I¥C¥" + If(mcExpression, "").Trim + " ")
             nArrayList.Add("IcColumntype¥I¥C¥" + cBocolumnType.Text)
             nArrayList.Add("IcReportname¥I¥C¥" + cBoLayoutName.Text + " ")
             nArrayList.Add("InColumnwidth¥I¥N¥" + nTxtWidth.Text)
@@ -217,7 +217,7 @@ Public Class FrmAddColumn
             Dim nLinenumber As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    nLinenumber = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    nLinenumber = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & _
@@ -288,7 +288,7 @@ Public Class FrmAddColumn
             Dim nLinenumber As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    nLinenumber = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    nLinenumber = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & _
@@ -348,7 +348,7 @@ Public Class FrmAddColumn
             Dim nLinenumber As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    nLinenumber = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    nLinenumber = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & _

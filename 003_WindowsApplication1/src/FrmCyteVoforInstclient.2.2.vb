@@ -169,7 +169,7 @@ Partial Public Class FrmCyteVoforInstclient
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, ":line") = True Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    nLine = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    nLine = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             ' GetCurrentMethod names this Load handler, so the message shows the method and the

@@ -86,7 +86,7 @@ Public Class frmPortfolioMaster
             Dim lnErrLine As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrLine = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    lnErrLine = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnErrLine, "ZENSATRO Error")
@@ -143,7 +143,7 @@ Public Class frmPortfolioMaster
             Dim lnErrLine As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrLine = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    lnErrLine = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnErrLine, "ZENSATRO Error")
@@ -179,7 +179,7 @@ Public Class frmPortfolioMaster
             Dim lnErrLine As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrLine = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    lnErrLine = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnErrLine, "ZENSATRO Error")
@@ -218,7 +218,7 @@ Public Class frmPortfolioMaster
             Dim lnErrLine As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrLine = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    lnErrLine = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnErrLine, "ZENSATRO Error")
