@@ -8,7 +8,7 @@ Imports System.Text.RegularExpressions
 Public Class FrmAddColumn
 
     Public AddColumnSave As Boolean = False
-    Private vSeqNoDtl As String
+    Private vSeqNoDtl As String = ""
 
     Private Sub hleExit_OpenLink(sender As Object, e As OpenLinkEventArgs) Handles hleExit.OpenLink
         Me.Close()
