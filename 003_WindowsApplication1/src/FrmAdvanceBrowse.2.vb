@@ -143,9 +143,16 @@ Public Class FrmAdvanceBrowse
 
     Private Sub FrmAdvanceBrowse_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         FormLoaded = True
+        Dim layoutRestored As Boolean = False
         If IO.File.Exists(LayoutFileName) Then
             grVwAdvBrowse.RestoreLayoutFromXml(LayoutFileName, OptionsLayoutBase.FullLayout)
-        Else
+            layoutRestored = LayoutMatchesSource()
+            If Not layoutRestored Then
+                grVwAdvBrowse.ActiveFilter.Clear()
+                grVwAdvBrowse.PopulateColumns()
+            End If
+        End If
+        If Not layoutRestored Then
             grVwAdvBrowse.ClearGrouping()
             ' The default grouping uses the third column, so the data source needs at least three
             ' columns when no saved layout exists.
@@ -157,6 +164,17 @@ Public Class FrmAdvanceBrowse
         ' saved option value.
         grVwAdvBrowse.OptionsBehavior.CopyToClipboardWithColumnHeaders = False
     End Sub
+
+    Private Function LayoutMatchesSource() As Boolean
+        Dim dt As DataTable = TryCast(grConAdvBrowse.DataSource, DataTable)
+        If dt Is Nothing AndAlso TypeOf grConAdvBrowse.DataSource Is DataView Then dt = CType(grConAdvBrowse.DataSource, DataView).Table
+        If dt Is Nothing Then Return True
+        If grVwAdvBrowse.Columns.Count <> dt.Columns.Count Then Return False
+        For Each col As DataColumn In dt.Columns
+            If grVwAdvBrowse.Columns(col.ColumnName) Is Nothing Then Return False
+        Next
+        Return True
+    End Function
 
     Private Sub grVwAdvBrowse_CustomDrawGroupRow(sender As Object, e As RowObjectCustomDrawEventArgs) Handles grVwAdvBrowse.CustomDrawGroupRow
         Dim gv As GridView = TryCast(sender, GridView)
@@ -189,9 +207,8 @@ Public Class FrmAdvanceBrowse
             Dim DTR As DataRow = TryCast(grVwAdvBrowse.GetRow(intCurrentRow), DataRowView).Row
             Dim intColIndex As Integer = 0
             For Each colShow As GridColumn In grVwAdvBrowse.Columns
-                ' This assumes the grid columns are in the same order as the DataTable columns,
-                ' since values are read by position. A repeated FieldName makes Add throw.
-                ReturnData.Add(colShow.FieldName, DTR.ItemArray(intColIndex))
+                ' Values are read by field name. A repeated FieldName makes Add throw.
+                ReturnData.Add(colShow.FieldName, DTR(colShow.FieldName))
                 intColIndex += 1
             Next
 
