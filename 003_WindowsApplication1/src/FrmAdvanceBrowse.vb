@@ -148,9 +148,16 @@ Public Class FrmAdvanceBrowse
 
         ' Restored in Shown, after binding has created the columns; the fallback groups by the
         ' third column and needs at least three.
+        Dim layoutRestored As Boolean = False
         If IO.File.Exists(LayoutPath) Then
             grVwAdvBrowse.RestoreLayoutFromXml(LayoutPath, DevExpress.Utils.OptionsLayoutBase.FullLayout)
-        Else
+            layoutRestored = LayoutMatchesSource()
+            If Not layoutRestored Then
+                grVwAdvBrowse.ActiveFilter.Clear()
+                grVwAdvBrowse.PopulateColumns()
+            End If
+        End If
+        If Not layoutRestored Then
             grVwAdvBrowse.ClearGrouping()
             grVwAdvBrowse.Columns.Item(2).VisibleIndex = 0
             grVwAdvBrowse.Columns.Item(2).GroupIndex = 0
@@ -159,6 +166,17 @@ Public Class FrmAdvanceBrowse
         grVwAdvBrowse.ExpandAllGroups()
         grVwAdvBrowse.OptionsBehavior.CopyToClipboardWithColumnHeaders = False
     End Sub
+
+    Private Function LayoutMatchesSource() As Boolean
+        Dim dt As DataTable = TryCast(grConAdvBrowse.DataSource, DataTable)
+        If dt Is Nothing AndAlso TypeOf grConAdvBrowse.DataSource Is DataView Then dt = CType(grConAdvBrowse.DataSource, DataView).Table
+        If dt Is Nothing Then Return True
+        If grVwAdvBrowse.Columns.Count <> dt.Columns.Count Then Return False
+        For Each col As DataColumn In dt.Columns
+            If grVwAdvBrowse.Columns(col.ColumnName) Is Nothing Then Return False
+        Next
+        Return True
+    End Function
 
 
 
@@ -196,10 +214,8 @@ Public Class FrmAdvanceBrowse
             Dim countdr As Integer = 0
 
             For Each c As DevExpress.XtraGrid.Columns.GridColumn In grVwAdvBrowse.Columns
-                ' Values are paired with columns by position, so this relies on the Columns
-                ' collection following the DataTable's column order; a repeated FieldName makes
-                ' Add throw.
-                mRequestTable.Add(c.FieldName, vDr.ItemArray(countdr))
+                ' Values are read by field name; a repeated FieldName makes Add throw.
+                mRequestTable.Add(c.FieldName, vDr(c.FieldName))
                 countdr += 1
             Next
 
@@ -216,10 +232,10 @@ Public Class FrmAdvanceBrowse
                 ' For an "SP Name" of "Access" this gives "SPAccess", which the second ShowDialog
                 ' overload returns.
                 SelectedSPName = String.Format("SP{0}", mRequestTable("SP Name"))
-                ' The key is the "SP Name" text with all spaces removed; a key missing from
+                ' The key is the "SP Name" text as it is, else with all spaces removed; a key missing from
                 ' RequestTable gives Nothing, so setting Label fails and is reported by the Catch
                 ' below.
-                vrequest = DirectCast(RequestTable(mRequestTable("SP Name").ToString().Replace(" ", String.Empty)), clsRequestFullDetail)
+                vrequest = DirectCast(If(RequestTable(mRequestTable("SP Name").ToString()), RequestTable(mRequestTable("SP Name").ToString().Replace(" ", String.Empty))), clsRequestFullDetail)
                 vrequest.Label = CStr(mRequestTable("Label Title"))
                 mRequestTable.Add(SelectedSPName, vrequest)
             End If
