@@ -48,9 +48,9 @@ Partial Public Class FrmAgentMaster : Inherits DevExpress.XtraEditors.XtraForm
                 XtraMessageBox.Show(lcErr.Substring(2).Trim, "ZENSATRO - " & Text, MessageBoxButtons.OK)
                 Return
             End If
-            ' With no rows the earlier data source is kept, so the grid goes on showing the
-            ' previous codes while moDataTable holds the empty result.
-            If (moDataTable.Rows.Count > 0) Then
+            ' The result is bound even when it has no rows, so the grid never goes on showing
+            ' codes that are no longer stored.
+            If (moDataTable IsNot Nothing) Then
                 ' Bound through DefaultView so sorting and filtering in the grid act on the view,
                 ' not on the query order of the table.
                 DNFillDisplay.DataSource = moDataTable.DefaultView

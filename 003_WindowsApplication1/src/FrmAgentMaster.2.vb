@@ -43,8 +43,9 @@ Partial Public Class FrmAgentMaster
                 Exit Sub
             End If
 
-            ' An empty result leaves the navigator's earlier DataSource in place.
-            If Dt_Trans.Rows.Count > 0 Then
+            ' The result is bound even when it has no rows, so the navigator never goes on
+            ' showing codes that are no longer stored.
+            If Dt_Trans IsNot Nothing Then
                 DNFillDisplay.DataSource = Dt_Trans.DefaultView
             End If
         Catch ex As Exception
