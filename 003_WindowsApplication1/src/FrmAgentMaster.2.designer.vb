@@ -386,8 +386,8 @@ Partial Class FrmAgentMaster
         Me.ctxtAgentPinCode.Properties.AppearanceReadOnly.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
         Me.ctxtAgentPinCode.Properties.AutoHeight = False
         Me.ctxtAgentPinCode.Properties.Mask.EditMask = "\d{1,6}"
-        Me.ctxtAgentPinCode.Properties.Mask.IgnoreMaskBlank = False
-        Me.ctxtAgentPinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.ctxtAgentPinCode.Properties.Mask.IgnoreMaskBlank = True
+        Me.ctxtAgentPinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ctxtAgentPinCode.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtAgentPinCode.Properties.MaxLength = 6
         Me.ctxtAgentPinCode.Size = New System.Drawing.Size(73, 23)
@@ -410,8 +410,8 @@ Partial Class FrmAgentMaster
         Me.ctxtAgentMobile.Properties.AutoHeight = False
         Me.ctxtAgentMobile.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.ctxtAgentMobile.Properties.Mask.EditMask = "\d{10}"
-        Me.ctxtAgentMobile.Properties.Mask.IgnoreMaskBlank = False
-        Me.ctxtAgentMobile.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.ctxtAgentMobile.Properties.Mask.IgnoreMaskBlank = True
+        Me.ctxtAgentMobile.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ctxtAgentMobile.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtAgentMobile.Properties.MaxLength = 10
         Me.ctxtAgentMobile.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -639,8 +639,8 @@ Partial Class FrmAgentMaster
         Me.ctxtCorrespondencePinCode.Properties.AutoHeight = False
         Me.ctxtCorrespondencePinCode.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.ctxtCorrespondencePinCode.Properties.Mask.EditMask = "\d{1,6}"
-        Me.ctxtCorrespondencePinCode.Properties.Mask.IgnoreMaskBlank = False
-        Me.ctxtCorrespondencePinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.ctxtCorrespondencePinCode.Properties.Mask.IgnoreMaskBlank = True
+        Me.ctxtCorrespondencePinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ctxtCorrespondencePinCode.Properties.Mask.PlaceHolder = Global.Microsoft.VisualBasic.ChrW(32)
         Me.ctxtCorrespondencePinCode.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtCorrespondencePinCode.Properties.MaxLength = 6
