@@ -204,7 +204,7 @@ Partial Public Class FrmAgentMaster
         If (e.KeyCode = Keys.Escape) Then
             ' Escape reloads the current record from the database, overwriting anything typed, but
             ' not while mCucat is "I" or "U".
-            If (Not mCucat = "I" And Not mCucat = "U") Then
+            If (Not mCucat = "I" And Not mCucat = "U") AndAlso CurrentPos >= 0 AndAlso CurrentPos < moDataTable.Rows.Count Then
                 Call DisplayRecords(moDataTable.Rows(CurrentPos)(0).ToString)
                 XtraMessageBox.Show("Data Refreshed", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
             End If

@@ -192,7 +192,7 @@ Partial Public Class FrmAgentMaster
         If e.KeyCode = Windows.Forms.Keys.Escape Then
             ' Outside the add modes, Escape discards unsaved edits by reloading the agent whose
             ' code is in the grid row's first column.
-            If gstrSaveMode <> gc_strSnapAdd And gstrSaveMode <> gc_strEditAdd Then
+            If gstrSaveMode <> gc_strSnapAdd And gstrSaveMode <> gc_strEditAdd AndAlso iCurRowPos >= 0 AndAlso iCurRowPos < grdvwFillDisplay.Rows.Count Then
 
                 Fill_data(grdvwFillDisplay.Rows(iCurRowPos)(0).ToString())
                 Dim dg As DialogResult
