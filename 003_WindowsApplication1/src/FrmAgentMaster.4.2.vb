@@ -306,9 +306,8 @@ Partial Public Class FrmAgentMaster
     ''' </summary>
     Private Sub dtxtIsueDate_Leave(sender As Object, e As EventArgs) Handles dtxtIsueDate.Leave
         If Not IsExiting Then
-            ' Both sides are strings, so this is a text comparison, not a date comparison. Under
-            ' Option Compare Text it is also case-insensitive.
-            If dtxtIsueDate.Text < Format(Today, "dd/mm/yyyy") And (mCucat = "I" Or mCucat = "U") Then
+            ' The entered text is read as a date and compared with today's date.
+            If IsDate(dtxtIsueDate.Text) AndAlso CDate(dtxtIsueDate.Text) < Today And (mCucat = "I" Or mCucat = "U") Then
                 ' This message has no icon, unlike the other field checks.
                 XtraMessageBox.Show("Issue Date cannot be less than System date", "ZENSATRO - " & Me.Text, System.Windows.Forms.MessageBoxButtons.OK)
                 dtxtIsueDate.Focus()
