@@ -13,7 +13,7 @@ Partial Public Class FrmAgentMaster
         Dim lcCmd As String
         Dim lcVar As String
         Dim lodt As DataTable
-        If leCityMast.Text.Trim <> "" And (mCucat = "I" Or mCucat = "U") Then
+        If leStateMast.Text.Trim <> "" And (mCucat = "I" Or mCucat = "U") Then
             lcVar = ""
             lcCmd += " Select tblCmstates.nStatecode as nStatecode,tblCmstates.cStatename as cStatename"
             ' Single quotes are doubled so a name such as O'Neil stays inside the SQL literal. The
@@ -56,9 +56,7 @@ Partial Public Class FrmAgentMaster
     ''' </summary>
     Private Sub FrmAgentMaster_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = Chr(27) Then
-            ' mCucat becomes "R" before the confirmation, so it stays "R" even if the user answers
-            ' No.
-            mCucat = "R"
+            ' The refresh handler sets mCucat to "R" only if the user answers Yes.
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -278,8 +276,7 @@ Partial Public Class FrmAgentMaster
                 ' The first entry, "Oresult", has no value. The rest carry the mode and the
                 ' trimmed field text, each after the last ¥.
                 .Add("Oresult¥O¥C¥")
-                ' The mode goes to the procedure as written: "I" after Add, "U" after Edit, "X"
-                ' after an earlier No.
+                ' The mode goes to the procedure as written: "I" after Add, "U" after Edit.
                 .Add("iUact¥I¥C¥" & mCucat)
                 .Add("Icagentcode¥I¥C¥" & ctxtAgentcode.Text.Trim)
                 .Add("Icagentfirstname¥I¥C¥" & ctxtAgentFirstName.Text.Trim)
@@ -352,8 +349,7 @@ Partial Public Class FrmAgentMaster
             ' With No, the entry stays editable. The code box stays locked.
             moLdcommFunc.LD_EnableChange(Me, True)
             ctxtAgentcode.Enabled = False
-            ' While mCucat is "X", the state Leave checks do not run.
-            mCucat = "X"
+            ' mCucat keeps its "I" or "U" mode, so the state Leave checks still run.
             Exit Sub
         ElseIf lcMsg = Windows.Forms.DialogResult.Cancel Then '2
             ' With Cancel, typed values are discarded and the first stored record is shown if

@@ -337,6 +337,28 @@ Public Class UtiMastersTests
     End Sub
 
     ''' <summary>
+    ''' The agent master's Save answered No keeps the new agent in the form; the next Save (Yes) adds it.
+    ''' </summary>
+    <Fact>
+    Public Sub AgentSavedAfterAnsweringNoOnceIsAdded()
+        Dim opened = Masters.Opened("mnuagent", "FrmAgentMaster")
+        Dim screen = opened.Screen
+        Try
+            Masters.Click(screen, "Add")
+            Dim code = CStr(Masters.Member(screen, "ctxtAgentcode").Text)
+            Masters.Type(screen, "ctxtAgentFirstName", "Arun")
+            Masters.Type(screen, "ctxtAgentLastName", "Mehta")
+            Masters.Type(screen, "ctxtPANNumber", "ABCDE2828F")
+            Assert.Equal({"Do You Want To Save"}, Masters.Click(screen, "Save", DialogResult.No))
+            Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Masters.Click(screen, "Save"))
+            Assert.Equal("Arun", CStr(Masters.Rows($"select cagentfirstname from tblagent where cagentcode = '{code}'").Rows(0)(0)))
+        Finally
+            Masters.Leave(opened)
+            Execute("delete from tblagent where cpannumber = 'ABCDE2828F'")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The RM master through its toolbar: Add gives the next employee code, the RM is saved, found again with
     ''' Browse, renamed and deleted.
     ''' </summary>
