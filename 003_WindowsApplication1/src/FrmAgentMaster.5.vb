@@ -21,9 +21,9 @@ Partial Public Class FrmAgentMaster
         ' With an empty mode no lookup runs and any value is accepted.
         If _sDmode = "" Then
         Else
-            ' The lookup is built from code 6 and fixed empty arguments. The entered text is not
-            ' passed to it.
-            CurStr = CStr(objMaster.getAgentMaster(CurCompName, 6, "", "", "", CurCompSpecLvl))
+            ' The lookup is built from code 6 and the entered text, passed as the tax ID argument,
+            ' with the other arguments left empty.
+            CurStr = CStr(objMaster.getAgentMaster(CurCompName, 6, "", ctxtPANNumber.Text, "", CurCompSpecLvl))
             tblList = ClientFunctions.FillValidateList(CurStr, CurConstr, CurCompName, Primaryplancode(0), FoundMsg, CurCompSpecLvl)
             ' A Nothing table and an empty table are both treated as "not on record".
             If IsNothing(tblList) = False Then
@@ -136,11 +136,9 @@ Partial Public Class FrmAgentMaster
     Private Sub dtxtIsueDate_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtxtIsueDate.Leave
         ' While _Cancel is set, leaving the field skips the date check.
         If _Cancel = False Then
-            ' Both sides are strings, so "before today" means earlier in the text order of
-            ' DefDateFormat, compared without case under Option Compare Text. This matches
-            ' calendar order only when the format puts year, then month, then day, each at a fixed
-            ' width. Only Add and Copy modes warn. Other modes accept any date.
-            If dtxtIsueDate.Text < Format(Today, DefDateFormat) And (_sDmode = ModAdd Or _sDmode = ModCopy) Then
+            ' The entered text is read as a date and compared with today's date. Only Add and Copy
+            ' modes warn. Other modes accept any date.
+            If IsDate(dtxtIsueDate.Text) AndAlso CDate(dtxtIsueDate.Text) < Today And (_sDmode = ModAdd Or _sDmode = ModCopy) Then
                 Dim result = XtraMessageBox.Show((MSG25041), TitleMsgWarning & Me.Text, MessageBoxButtons.OK)
                 ' The date is left as entered. The warning and the return of focus are the only
                 ' effect.
