@@ -19,7 +19,7 @@ Partial Public Class FrmAgentMaster
 
     Private Sub SaveData() Handles Me.c6ed30d9fec5dca5b24b4ad16fcded7f1
         Try
-            ' The checks run in order: write rights, then mandatory fields, then a non-empty agent
+            ' The checks run in order: write rights, then mandatory fields, then a loaded agent
             ' table. Any failure returns before the confirmation prompt, so nothing reaches the
             ' web service.
             If Not Validate_UserRights(Authenticate.AccessType.WriteAccess, Me, True) Then
@@ -32,9 +32,9 @@ Partial Public Class FrmAgentMaster
                 Return
 
             End If
-            ' The save is refused while the loaded agent table has no rows, even though the new
-            ' agent's values come from the controls.
-            If c0ebbfc86111978cdc266fad584273e6d.Rows.Count = 0 Then
+            ' The save is refused only while the agent table is not loaded; an empty table is
+            ' allowed because the new agent's values come from the controls.
+            If c0ebbfc86111978cdc266fad584273e6d Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("No data found...", Me.Text, MessageBoxButtons.OK)
                 Return
             End If
@@ -49,7 +49,7 @@ Partial Public Class FrmAgentMaster
                 ' an empty value.
                 HashData.Add("7")
                 HashData.Add("AA0055=" + c8fa0a7fff1483008be97e5ee4aae676a)
-                HashData.Add("AAA0056=" + Me.ctxtAgentcode.Text.Trim)
+                HashData.Add("AA0056=" + Me.ctxtAgentcode.Text.Trim)
                 HashData.Add("AA0002=" + Me.ctxtAgentFirstName.Text.Trim)
                 HashData.Add("AA0071=" + Me.ctxtAgentMiddleName.Text.Trim)
                 HashData.Add("AA0003=" + Me.ctxtAgentLastName.Text.Trim)
@@ -116,6 +116,7 @@ Partial Public Class FrmAgentMaster
         Catch ex As Exception
             ' Any exception from validation, the web call or reply parsing is reported here and
             ' does not propagate out of the handler.
+            WaitForm.Instance.Visible = False
             LD_MsgBox(ex, Me)
         End Try
     End Sub
