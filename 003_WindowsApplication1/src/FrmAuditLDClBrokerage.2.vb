@@ -46,7 +46,7 @@ Public Class FrmAuditLDClBrokerage
             Dim intErrorLine As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    intErrorLine = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    intErrorLine = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
             Errormanager.DisplayError(intErrorLine, ex.Message, Me.Name, MethodBase.GetCurrentMethod.Name, gcUserId, Nothing)
@@ -216,7 +216,7 @@ Public Class FrmAuditLDClBrokerage
             Dim intErrorLine As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    intErrorLine = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    intErrorLine = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
             Errormanager.DisplayError(intErrorLine, ex.Message, Me.Name, MethodBase.GetCurrentMethod.Name, gcUserId, Nothing)
