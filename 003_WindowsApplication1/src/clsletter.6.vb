@@ -71,7 +71,7 @@ Partial Public Class clsletter
             End If
 
             '24.09.2020
-            l_cClientfilter &= p_cReportcond.Replace("'", "''")
+            l_cClientfilter &= p_cReportcond
 
             If Not g_CommDbConn Then
                 g_cCommonSql = ""
@@ -112,7 +112,7 @@ Partial Public Class clsletter
             l_cSqlstring &= " select s_rgacc.cingac Loan_No,s_rgacc.cexttno1 NIC,s_application.applicationName"
 
             '1.5.1
-            l_cSqlstring &= "  ,case when trunc(s_court.Doconjmt)>l_doead then 'Conjunct Case' else Case when trim(s_rgacc.cstacc) = (to_char(l_udsval)) then 'New Case Notice' else Case when (trim(s_case.Cprccod)=to_char(l_ndefault)and s_case.Cprccodsta=trim(l_cinterest)) then 'Default Case Notice' else Case when(trim(s_case.Cprccod)=to_char(l_nleagal) and trim(s_case.Cprccodsta)=trim(l_nappcons)) then 'Appointment of Consent Order' else Case when trim(s_rgacc.cstacc) = (to_char(l_nwrittenoff))   then 'written off notice' else Case when trim(s_rgacc.cstacc) = (to_char(l_nsettled))   then 'settled notice' else '' end  end end end end end end as Notice_Type,"
+            l_cSqlstring &= "  ,case when trunc(s_court.Doconjmt)>l_doead then 'Conjunct Case' else Case when trim(s_rgacc.cstacc) = (to_char(l_udsval)) then 'New Case Notice' else Case when (trim(s_case.Cprccod)=to_char(l_ndefault)and s_case.Cprccodsta=trim(l_cinterest)) then 'Default Case Notice' else Case when(trim(s_case.Cprccod)=to_char(l_nleagal) and trim(s_case.Cprccodsta)=trim(l_nappcons)) then 'Appointment of Consent Order' else Case when trim(s_rgacc.cstacc) = (to_char(l_nwrittenoff))   then 'written off notice' else Case when trim(s_rgacc.cstacc) = (to_char(l_nsettled))   then 'settled notice' else '' end  end end end end end end as Notice_Type"
 
             '20.04.2020
             l_cSqlstring &= "  ,trunc(s_rgacc.dlstpay) Settlemnt_Date, case when trunc(s_court.Doconjmt)>l_doead then trunc(s_court.Doconjmt) else trunc(s_rgacc.Dnotlet) end Date_of_Emf_Letter,trunc(s_rgacc.dlstpay) Date_of_Settlemnt,s_rgaps.napsbal Apps_Balance,(s_rgaps.nautamt+nvl(s_rgaps.namcost,0)) Legal_Cost,s_rgacc.nbilout-NVL(s_rgaps.namrem,0)-s_rgacc.napspay Total_Arrears, 3500 As Registration_Fee,s_rgaps.nsestax Tax_On_Security"
@@ -127,16 +127,17 @@ Partial Public Class clsletter
             l_cSqlstring &= " and trunc(s_rgacc.dlstpay) not between to_date('" & fn_EscapeLiteral(p_cFromDate) & "','YYYY/MM/DD')"
             l_cSqlstring &= " and to_date('" & fn_EscapeLiteral(p_cTodate) & "','YYYY/MM/DD') "
             l_cSqlstring &= " and trim(s_rgacc.cstacc) not in ( '2414') "
-            l_cSqlstring &= " and (trim(s_rgacc.cstacc)<> (select tm.prvval from s_uds tm where tm.cmodtyp='General' and tm.cmodcod='Settlemnt') "
+            l_cSqlstring &= " and (trim(s_rgacc.cstacc)<> (select tm.prvval from s_uds tm where tm.cmodtyp='General' and tm.cmodcod='Settlemnt')) "
             l_cSqlstring &= " and (trim(s_rgacc.cstacc)<>'1114' )"
             l_cSqlstring &= "  and (trunc(s_rgacc.dlstpay) > l_doead or s_rgacc.dlstpay is null)"
+            l_cSqlstring &= l_cClientfilter
 
             l_cSqlstring &= "  union all "
 
             l_cSqlstring &= " select s_rgacc.cingac Loan_No,s_rgacc.cexttno1 NIC,s_application.applicationName"
 
             '1.5.1
-            l_cSqlstring &= "  ,case when trunc(s_court.Doconjmt)>l_doead then 'Conjunct Case' else Case when trim(s_rgacc.cstacc) = (to_char(l_udsval)) then 'New Case Notice' else Case when (trim(s_case.Cprccod)=to_char(l_ndefault)and s_case.Cprccodsta=trim(l_cinterest)) then 'Default Case Notice' else Case when(trim(s_case.Cprccod)=to_char(l_nleagal) and trim(s_case.Cprccodsta)=trim(l_nappcons)) then 'Appointment of Consent Order' else case when trim(s_rgacc.cstacc) = (to_char(l_nwrittenoff))   then 'written off notice' else Case when trim(s_rgacc.cstacc) = (to_char(l_nsettled))   then 'settled notice' else '' end  end end end end end end as Notice_Type,"
+            l_cSqlstring &= "  ,case when trunc(s_court.Doconjmt)>l_doead then 'Conjunct Case' else Case when trim(s_rgacc.cstacc) = (to_char(l_udsval)) then 'New Case Notice' else Case when (trim(s_case.Cprccod)=to_char(l_ndefault)and s_case.Cprccodsta=trim(l_cinterest)) then 'Default Case Notice' else Case when(trim(s_case.Cprccod)=to_char(l_nleagal) and trim(s_case.Cprccodsta)=trim(l_nappcons)) then 'Appointment of Consent Order' else case when trim(s_rgacc.cstacc) = (to_char(l_nwrittenoff))   then 'written off notice' else Case when trim(s_rgacc.cstacc) = (to_char(l_nsettled))   then 'settled notice' else '' end  end end end end end end as Notice_Type"
 
             '20.04.2020
             l_cSqlstring &= "  ,trunc(s_rgacc.dlstpay) Settlemnt_Date, case when trunc(s_court.Doconjmt)>l_doead then trunc(s_court.Doconjmt) else trunc(s_rgacc.Dnotlet) end Date_of_Emf_Letter,trunc(s_rgacc.dlstpay) Date_of_Settlemnt,s_rgaps.napsbal Apps_Balance,(s_rgaps.nautamt+nvl(s_rgaps.namcost,0)) Legal_Cost,s_rgacc.nbilout-NVL(s_rgaps.namrem,0)-s_rgacc.napspay Total_Arrears, 3500 As Registration_Fee,s_rgaps.nsestax Tax_On_Security"
@@ -150,7 +151,7 @@ Partial Public Class clsletter
             l_cSqlstring &= " and s_rgaps.nsestax is null "
             l_cSqlstring &= " and trunc(s_rgacc.dappass) <= l_doead and s_rgacc.cclino=s_application.cclino(+) "
             l_cSqlstring &= " and trim(s_rgacc.cstacc) not in ( '2414') "
-            l_cSqlstring &= " and (trim(s_rgacc.cstacc) <> (select tm.prvval from s_uds tm where tm.cmodtyp='General' and tm.cmodcod='Settlemnt') "
+            l_cSqlstring &= " and (trim(s_rgacc.cstacc) <> (select tm.prvval from s_uds tm where tm.cmodtyp='General' and tm.cmodcod='Settlemnt')) "
             l_cSqlstring &= " and (trim(s_rgacc.cstacc)<>'1114' )"
             l_cSqlstring &= "  and (trunc(s_rgacc.dlstpay) > l_doead or s_rgacc.dlstpay is null)"
 
@@ -175,9 +176,9 @@ Partial Public Class clsletter
             End If
             If g_bQueryresult = False Then
                 If p_cOutputoption = gc_cfileoption Then
-                    l_cSqlstring = " truncate table cc_clx_holdr "
+                    l_cSqlstring = " BEGIN"
 
-                    l_cSqlstring &= " BEGIN"
+                    l_cSqlstring &= " BEGIN EXECUTE IMMEDIATE 'truncate table cc_clx_holdr'; EXCEPTION WHEN OTHERS THEN NULL; END;"
                     l_cSqlstring &= " EXECUTE IMMEDIATE 'CREATE TABLE cc_clx_holdr(ccntrno Varchar2(10),napscod Varchar2(10),cmapno Varchar2(10),"
                     l_cSqlstring &= "crecno Varchar2(10),dgensys Date,cbtcapno Varchar2(100),lapscod Long,"
                     l_cSqlstring &= "cdividarr Varchar2(10),nprevbalarr Number(18,2),ndiviarr Number(18,2),"
@@ -205,6 +206,7 @@ Partial Public Class clsletter
             Return g_cOracleTable
 
         Catch ex As Exception
+            p_bRecordfound = False
             sb_error_logs(ex, Nothing)
         End Try
     End Function
