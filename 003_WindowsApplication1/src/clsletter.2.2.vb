@@ -140,11 +140,15 @@ Partial Public Class clsletter
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
+                p_bRecordfound = lbrecfound
+                lodataset.Tables.Add(New DataTable)
+                Return lodataset
             End If
 
             If lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
+                p_bRecordfound = lbrecfound
                 lodataset.Tables.Add(lodata)
                 Return lodataset
             End If

@@ -27,7 +27,7 @@ Partial Public Class clsletter
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        lccondition += IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lccondition += IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lccondition += " In " & p_cUdsstr.Trim
                     End If
                 End If
@@ -73,12 +73,16 @@ Partial Public Class clsletter
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
 
                 lbrecfound = False
+                p_bRecordfound = lbrecfound
+                lodataset.Tables.Add(New DataTable)
+                Return lodataset
             End If
 
             If lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
 
                 lbrecfound = False
+                p_bRecordfound = lbrecfound
                 lodataset.Tables.Add(lodata)
                 Return lodataset
             End If

@@ -327,8 +327,7 @@ Partial Public Class clsletter
                     If lodata Is Nothing Then
                         XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                         lbrecfound = False
-                    End If
-                    If lodata.Rows.Count <= 0 Then
+                    ElseIf lodata.Rows.Count <= 0 Then
                         XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                         lbrecfound = False
                     End If
@@ -434,6 +433,7 @@ Partial Public Class clsletter
                             lodata = LD_DataTable(lcQuery, p_cUserid, p_cUserPassword, p_cDatabaseString, lcErrormsg)
 
                         End If
+                        p_bRecordfound = lbrecfound
                         Return lodata
                     End If
 
@@ -490,8 +490,7 @@ Partial Public Class clsletter
                     If lodata Is Nothing Then
                         XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                         lbrecfound = False
-                    End If
-                    If lodata.Rows.Count <= 0 Then
+                    ElseIf lodata.Rows.Count <= 0 Then
                         XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                         lbrecfound = False
                     End If
@@ -552,8 +551,7 @@ Partial Public Class clsletter
                     If lodata Is Nothing Then
                         XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                         lbrecfound = False
-                    End If
-                    If lodata.Rows.Count <= 0 Then
+                    ElseIf lodata.Rows.Count <= 0 Then
                         XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                         lbrecfound = False
                     End If
@@ -622,8 +620,7 @@ Partial Public Class clsletter
                     If lodata Is Nothing Then
                         XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                         lbrecfound = False
-                    End If
-                    If lodata.Rows.Count <= 0 Then
+                    ElseIf lodata.Rows.Count <= 0 Then
                         XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                         lbrecfound = False
                     End If

@@ -26,7 +26,7 @@ Partial Public Class clsletter
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        lccriteria = lccriteria & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lccriteria = lccriteria & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lccriteria = lccriteria + " In " + p_cUdsstr.Trim
                     End If
                 End If
@@ -100,8 +100,7 @@ Partial Public Class clsletter
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
             End If

@@ -21,7 +21,7 @@ Partial Public Class clsletter
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        lsCondition = lsCondition & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lsCondition = lsCondition & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lsCondition = lsCondition & " In " & p_cUdsstr.Trim
                     End If
                 End If
@@ -56,8 +56,7 @@ Partial Public Class clsletter
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
             End If
@@ -101,7 +100,7 @@ Partial Public Class clsletter
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        lsCondition = lsCondition & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lsCondition = lsCondition & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lsCondition = lsCondition & " In " & p_cUdsstr.Trim
                     End If
                 End If
@@ -134,8 +133,7 @@ Partial Public Class clsletter
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
             End If
@@ -181,7 +179,7 @@ Partial Public Class clsletter
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        lsCondition = lsCondition & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lsCondition = lsCondition & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lsCondition = lsCondition & " In " & p_cUdsstr.Trim
                     End If
                 End If
@@ -212,15 +210,17 @@ Partial Public Class clsletter
             lodata = New DataTable
             lodata = LD_DataTable(lsSql, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrormsg)
             lbrecfound = True
-            lodataset.Tables.Add(lodata)
+            lodataset.Tables.Add(If(lodata, New DataTable))
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
+                p_bRecordfound = lbrecfound
                 Return lodataset
             End If
             If lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
+                p_bRecordfound = lbrecfound
                 Return lodataset
             End If
             p_bRecordfound = lbrecfound
