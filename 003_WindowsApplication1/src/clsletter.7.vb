@@ -142,6 +142,9 @@ Partial Public Class clsletter
 
         Catch Exp As Exception
             WriteErrorlog(Exp, Nothing)
+            mbBlnstatus = False
+            p_bRecordfound = False
+            Return Nothing
         End Try
 
     End Function
