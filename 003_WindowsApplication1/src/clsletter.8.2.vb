@@ -21,7 +21,7 @@ Partial Public Class clsletter
                         End If
                     Case "Uds"
                         If p_cUdsstr.Trim <> "" Then
-                            lccondstr = lccondstr & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                            lccondstr = lccondstr & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                             lccondstr = lccondstr & " In " & p_cUdsstr.Trim
                         End If
                 End Select
