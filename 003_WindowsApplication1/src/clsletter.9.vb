@@ -46,7 +46,7 @@ Partial Public Class clsletter
                 gcShareMaster &= "on ltr.new_sid = trn.client_id "
                 gcShareMaster &= vbCrLf
             End If
-            lcSpCall &= gcShareMaster & " SELECT 'TORVONIA' as ayus_entity, ltr.client_id client_code, ltr.client_name, " & vbCrLf
+            lcSpCall &= " SELECT 'TORVONIA' as ayus_entity, ltr.client_id client_code, ltr.client_name, " & vbCrLf
             lcSpCall &= " ltr.address1, ltr.address2, ltr.address3, ltr.address4, ltr.city, ltr.postal_cd, ltr.country, " & vbCrLf ' Getting Data AH Address
             lcSpCall &= " trn.client_id clientid,trn.trx_id trxid, trn_ccy ccy, " & vbCrLf
             lcSpCall &= " sum(trn.total_bal_unit) unit, sum(trn.total_aum) naw, trn.book_amount " & vbCrLf
@@ -54,7 +54,7 @@ Partial Public Class clsletter
             lcSpCall &= " left join (select distinct client_id,trx_ccy total_aum,trx_price aum_price,pub_dt,fund_id,inputdt aum_inputdt,trx_dt aum_trxdt from ap_price " & vbCrLf
             lcSpCall &= "  where trx_dt=(select max(trx_dt) from ap_price ap where ap.fund_id = fund_id and ap.trx_dt<=trx.trx_dt) " & vbCrLf
             lcSpCall &= "  and valid='Y' " & vbCrLf
-            lcSpCall &= " )ap on ap.fund_id=trn.fund_id WHERE 1=1 " & vbCrLf
+            lcSpCall &= " )ap on ap.fund_id=trn.fund_id " & gcShareMaster & " WHERE 1=1 " & vbCrLf
             lcSpCall &= lcTmpUdsStr
             lcSpCall &= " group by ltr.client_id, ltr.client_name, " &
                         "ltr.address1, ltr.address2, ltr.address3, ltr.address4, ltr.city, ltr.postal_cd, ltr.country, " &
@@ -143,6 +143,7 @@ Partial Public Class clsletter
             lcTmpUdsStr &= "and (trn.trx_dt >= To_Date('" & Replace(p_cFromDate, "'", "''") & "', 'yyyy-mm-dd')"
             lcTmpUdsStr &= " and trn.trx_dt <= To_Date('" & Replace(p_cTodate, "'", "''") & "', 'yyyy-mm-dd')" & ")"
 
+            lcTmpUdsStr &= ") crs on 1=1 " & vbCrLf
             lcSpCall = ""
             If gcShareMaster.IndexOf("V_SHAREMASTER") > 0 Then gbStartFrInput = False
             If Not gbStartFrInput Then
@@ -151,7 +152,7 @@ Partial Public Class clsletter
                 gcShareMaster &= "on ltr.new_sid = trn.client_id "
                 gcShareMaster &= " " & vbCrLf
             End If
-            lcSpCall &= gcShareMaster & " SELECT 'TORVONIA' as ayus_entity, ltr.client_id client_code, ltr.client_name," & vbCrLf
+            lcSpCall &= " SELECT 'TORVONIA' as ayus_entity, ltr.client_id client_code, ltr.client_name," & vbCrLf
             lcSpCall &= "ltr.address1, ltr.address2, ltr.address3, ltr.address4, ltr.city, ltr.postal_cd, ltr.country," & vbCrLf ' Getting Data AH Address
             lcSpCall &= "trn.client_id clientid,trn.trx_id trxid, trn_ccy ccy, " & vbCrLf
             lcSpCall &= " sum(trn.total_bal_unit) unit, sum(trn.total_aum) naw, trn.book_amount " & vbCrLf
@@ -166,7 +167,7 @@ Partial Public Class clsletter
                         "          where nav_dt=(select max(nav_dt) from ap_nav_dtl nav" & vbCrLf &
                         "                        where nav.fund_id = fund_id and nav.nav_dt<=trx.trx_dt)" & vbCrLf &
                         "          and valid='Y'" & vbCrLf &
-                        "         )nav on nav.fund_id=trn.fund_id " & vbCrLf &
+                        "         )nav on nav.fund_id=trn.fund_id " & vbCrLf & gcShareMaster &
                         " WHERE 1=1 " & vbCrLf
             lcSpCall &= lcTmpUdsStr
             lcSpCall &= " group by ltr.client_id, ltr.client_name, " &
