@@ -30,7 +30,7 @@ Partial Public Class clsletter
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        lcClientCondition = lcClientCondition & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lcClientCondition = lcClientCondition & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lcClientCondition = lcClientCondition & " In " & p_cUdsstr.Trim
 
                     End If
@@ -79,10 +79,14 @@ Partial Public Class clsletter
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
+                p_bRecordfound = lbrecfound
+                lodataset.Tables.Add(New DataTable)
+                Return lodataset
             End If
             If lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
+                p_bRecordfound = lbrecfound
                 lodataset.Tables.Add(lodata)
                 Return lodataset
             End If
@@ -175,7 +179,7 @@ Partial Public Class clsletter
             lodataother = LD_DataTable(lcSqlStrin, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrormsg)
             If lcErrormsg.Substring(0, 2) <> "99" Then
                 lcSqlStrin = ""
-                lcSqlStrin = "select 0 as ncommonclientnumber,' ' as cclientcode,"
+                lcSqlStrin = "select 0 as ncommonclientnumber,' ' as cclientcode,cast(null as varchar2(1)) as cuniquecode,"
                 lcSqlStrin = lcSqlStrin & " ' ' as cdpid,' ' as cdpcode,' ' as cexchangecode,"
                 lcSqlStrin = lcSqlStrin & " ' ' aS cdepositoryname , ' ' AS cmarginbenifit,' ' as CPOAGIVEN, "
                 lcSqlStrin = lcSqlStrin & " ' ' as CBANKNAME  ,' ' as CBANKACCOUNTNUMBER,' ' as  cBANKACCOUNTTYPE,'A' as cstatus"
