@@ -55,7 +55,7 @@ Partial Public Class clsquery
             If p_sascore = "SAOther" Then
                 p_SQL &= " and c.CM_SORT_ADD_07 = ' '"
             Else
-                p_SQL &= " and c.CM_SORT_ADD_07 = '" & p_sascore.Replace("'", "''")
+                p_SQL &= " and c.CM_SORT_ADD_07 = '" & p_sascore.Replace("'", "''") & "'"
             End If
         End If
 
@@ -106,7 +106,7 @@ Partial Public Class clsquery
         If p_option = "Chk" Then
             p_SQL &= " select A.CM_FORM_NO ,A.cm_form_data ,A.CM_CNT_DATA, A.CM_CDE "
             p_SQL &= "" & p_FromTable
-            p_SQL &= "" & p_JoinTable
+            p_SQL &= "" & p_JoinTable & " WHERE 1=1 "
             If p_EntireDate = 0 Then
                 p_SQL &= " and A.cm_form_data >=" & p_FromDate & ""
                 p_SQL &= " and A.cm_form_data <=" & p_ToDate & ""
@@ -116,7 +116,7 @@ Partial Public Class clsquery
         If p_option = "Callhome" Then
             p_SQL &= " select A.CM_CDE "
             p_SQL &= "" & p_FromTable
-            p_SQL &= "" & p_JoinTable
+            p_SQL &= "" & p_JoinTable & " WHERE 1=1 "
             If p_EntireDate = 0 Then
                 p_SQL &= " and A.cm_form_data >=" & p_FromDate & ""
                 p_SQL &= " and A.cm_form_data <=" & p_ToDate & ""
