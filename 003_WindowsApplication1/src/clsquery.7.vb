@@ -6,7 +6,7 @@ Partial Public Class clsquery
 #Region " Eastern"
     Public Function comrptEkycfinalpdf(ByVal p_EntireDate As Integer, ByVal p_FromDate As String, ByVal p_ToDate As String, ByVal p_cformcode As String) As DataSet
         s = ""
-        s = s & " SELECT CLIENTID,"
+        s = s & " SELECT a.CLIENTID,"
         s = s & "        ACCOUNTNAME,"
         s = s & "        DP_INITIALS,"
         s = s & "       ACCOUNTNAME1,"
@@ -135,7 +135,7 @@ Partial Public Class clsquery
         ' dob1 is the number of days from 1858-11-17 to the birth date, times 86,400,000 ms per
         ' day. A date one day after that epoch gives 86400000. Dob is read as YYYYMMDD text, and
         ' when it is NULL the first 8 characters of CERT_INC_DATE are used instead.
-        s = s & "        TO_DATE(DECODE(a.dob,NULL,TO_DATE(SUBSTR(a.CERT_INC_DATE,1,8),'YYYYMMDD'),TO_DATE(a.dob,'YYYYMMDD'))- date'1858-11-17')*86400000 dob1, "
+        s = s & "        (DECODE(a.dob,NULL,TO_DATE(SUBSTR(a.CERT_INC_DATE,1,8),'YYYYMMDD'),TO_DATE(a.dob,'YYYYMMDD'))- date'1858-11-17')*86400000 dob1, "
         ' CHANNEL is always NULL because '' is NULL in Oracle, while det_ind is always a single
         ' space.
         s = s & "        '' CHANNEL "
@@ -181,8 +181,8 @@ Partial Public Class clsquery
         s = s & " and a.clientid    = ai.clientid(+)"
         s = s & " and a.clientid    = fd.clientid(+)"
         s = s & " and fd.mp_issuer_name = mp.mporguser(+)"
-        s = s & " and c.branch_code = mp.branch_code "
-        s = s & " AND a.dp_haircut_status  = ' ' "
+        s = s & " and c.branch_code(+) = mp.branch_code "
+        s = s & " AND (a.dp_haircut_status  = ' ' OR a.dp_haircut_status  = 'D') "
         ' Only 0 applies the date range; any other value returns every opening date. Both bounds
         ' are inclusive and are compared as text, so they must use the same format as the stored
         ' opendate.
