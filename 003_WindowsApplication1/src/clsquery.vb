@@ -105,9 +105,9 @@ Partial Public Class clsquery
 
         If p_SendonBoth = 1 Then
             strsql &= QueryTable.clichnadd_IN_BOTHL1 & vbCrLf
-            strsql = QueryTable.SELECT_ & vbCrLf
-            strsql &= ""
-            strsql &= ""
+            strsql &= QueryTable.SELECT_ & vbCrLf
+            strsql &= QueryTable.face_clinumc & vbCrLf
+            strsql &= QueryTable.face_clilname & vbCrLf
             strsql &= QueryTable.face_clifname & vbCrLf
             strsql &= QueryTable.face_cliadd1 & vbCrLf
             strsql &= QueryTable.face_cliadd2 & vbCrLf
