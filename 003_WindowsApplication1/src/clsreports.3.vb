@@ -110,8 +110,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lRecordfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lRecordfound = False
             End If
@@ -179,9 +178,9 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lRecordfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
+                lRecordfound = False
             End If
             p_bRecordfound = lRecordfound
             Return lodata
@@ -233,9 +232,9 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lRecordfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
+                lRecordfound = False
             End If
             p_bRecordfound = lRecordfound
             Return lodata
@@ -277,7 +276,7 @@ Partial Public Class clsReport
             lcFormula &= " from tblclientinwardaudit"
             lcFormula &= " where Trim(cclientcode) Is Not null"
             If p_CheckState = "0" Then
-                lcFormula &= " and (to_date(to_char(olddentrydate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & Replace(p_cFromDate, "'", "''") & "','dd/mm/yyyy') "
+                lcFormula &= " and (to_date(to_char(newdentrydate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & Replace(p_cFromDate, "'", "''") & "','dd/mm/yyyy') "
                 lcFormula &= " and to_date(to_char(newdentrydate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & Replace(p_cTodate, "'", "''") & "','dd/mm/yyyy') ) "
             End If
             lcFormula &= " order by newdstatusdate"
@@ -288,8 +287,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lRecordfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lRecordfound = False
             End If
@@ -370,8 +368,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lRecordfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lRecordfound = False
             End If

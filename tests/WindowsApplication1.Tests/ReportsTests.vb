@@ -178,7 +178,7 @@ Public Class ReportsTests
     End Sub
 
     ''' <summary>The report items whose rows the test makes while it runs (a verified and an active client, a user who is
-    ''' no DBA, a group holding a menu and one of its roles): the SQL that makes them and removes them, and a column and
+    ''' no DBA, a group holding a menu and one of its roles, a client's inward audit with no old entry date): the SQL that makes them and removes them, and a column and
     ''' value of the report's row.</summary>
     Public Shared ReadOnly Property RptAllOwnRows As TheoryData(Of String, String, String, String, String)
         Get
@@ -190,7 +190,9 @@ Public Class ReportsTests
                 {"mnuUserlistReport", "insert into tblutiuser (cuserid, cusername, cuseridstatus, dcreateddate) values ('RPTUSER9', 'REPORT USER NINE', 'A', current_date)",
                  "delete from tblutiuser where cuserid = 'RPTUSER9'", "UserName", "REPORT USER NINE"},
                 {"mnuRptUserGroupProfile", "insert into tblutigroup (cgroupid, cgroupname, cmenurole, nmenuroleindex) select 'RPTGRP', 'REPORT GROUP', 'M', nmenuindex from tblcmroleslookup where nroleindex = 1 union all select 'RPTGRP', 'REPORT GROUP', 'R', 1 from dual",
-                 "delete from tblutigroup where cgroupid = 'RPTGRP'", "Rights", "ADD"}}
+                 "delete from tblutigroup where cgroupid = 'RPTGRP'", "Rights", "ADD"},
+                {"mnuRptInOutAudit", "insert into tblclientinwardaudit (nserialno, cclientcode, newnentrymethod, newcsendrecflag, newdstatusdate, olddentrydate, newdentrydate) values (9903, 'RPT903', 3, 'R', current_date, null, current_date)",
+                 "delete from tblclientinwardaudit where nserialno = 9903", "Client Code", "RPT903"}}
         End Get
     End Property
 
