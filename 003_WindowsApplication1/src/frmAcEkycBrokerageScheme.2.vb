@@ -45,7 +45,8 @@ Partial Public Class frmAcEkycBrokerageScheme
     Private Sub lefirmname_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles lefirmname.Validated
         ' This reloads on every validation of the picker, even when the chosen firm has not
         ' changed.
-        Dim loadResult As Object = loaddata()
+        ' With no firm chosen there is nothing to load.
+        If lefirmname.EditValue IsNot Nothing Then loaddata()
     End Sub
 
 End Class
