@@ -29,7 +29,7 @@ Partial Public Class frmAcEkycBrokerageScheme
         dtData = clscommon.FillDataTable(strxml, getConnectionString, gDbFlag, gCurrentExchange(0), retStr, gCurrentPType)
 
         ' Each lookup is set up only while it has no data source. Repeat calls therefore add no
-        ' duplicate columns, and the first data loaded stays bound.
+        ' duplicate columns, and each call binds the data it has just loaded.
         If leIntraday.Properties.DataSource Is Nothing Then
             ' Intraday, future, currency, option and MFO share this one table, so they offer the
             ' same rate values.
@@ -42,6 +42,7 @@ Partial Public Class frmAcEkycBrokerageScheme
             leIntraday.Properties.DisplayMember = cPara
             leIntraday.Properties.ValueMember = cPara
         End If
+        leIntraday.Properties.DataSource = dtData
         If lefuture.Properties.DataSource Is Nothing Then
             lefuture.Properties.DataSource = dtData
             lefuture.Properties.SearchMode = SearchMode.AutoComplete
@@ -51,6 +52,7 @@ Partial Public Class frmAcEkycBrokerageScheme
             lefuture.Properties.DisplayMember = cPara
             lefuture.Properties.ValueMember = cPara
         End If
+        lefuture.Properties.DataSource = dtData
         If leCurrency.Properties.DataSource Is Nothing Then
             leCurrency.Properties.DataSource = dtData
             leCurrency.Properties.SearchMode = SearchMode.AutoComplete
@@ -60,6 +62,7 @@ Partial Public Class frmAcEkycBrokerageScheme
             leCurrency.Properties.DisplayMember = cPara
             leCurrency.Properties.ValueMember = cPara
         End If
+        leCurrency.Properties.DataSource = dtData
         If leOption.Properties.DataSource Is Nothing Then
             leOption.Properties.DataSource = dtData
             leOption.Properties.SearchMode = SearchMode.AutoComplete
@@ -69,6 +72,7 @@ Partial Public Class frmAcEkycBrokerageScheme
             leOption.Properties.DisplayMember = cPara
             leOption.Properties.ValueMember = cPara
         End If
+        leOption.Properties.DataSource = dtData
         If leMFO.Properties.DataSource Is Nothing Then
             leMFO.Properties.DataSource = dtData
             leMFO.Properties.SearchMode = SearchMode.AutoComplete
@@ -78,6 +82,7 @@ Partial Public Class frmAcEkycBrokerageScheme
             leMFO.Properties.DisplayMember = cPara
             leMFO.Properties.ValueMember = cPara
         End If
+        leMFO.Properties.DataSource = dtData
         dtData = Nothing
 
         ' Delivery gets a table of its own, fetched with the same mode, firm and arguments as
@@ -94,6 +99,7 @@ Partial Public Class frmAcEkycBrokerageScheme
             leDelivery.Properties.DisplayMember = cPara
             leDelivery.Properties.ValueMember = cPara
         End If
+        leDelivery.Properties.DataSource = dtData
 
         dtData = Nothing
         ' Mode 2 takes no firm name, so the DP scheme codes are the same for every firm.
@@ -127,6 +133,7 @@ Partial Public Class frmAcEkycBrokerageScheme
                         End If
                         BarItem.Tag = BarItem.Name
                     Next
+                    Me.Cursor = Cursors.Default
                 End If
 
             End If
@@ -178,9 +185,9 @@ Partial Public Class frmAcEkycBrokerageScheme
                 BarItem.Tag = BarItem.Name
             Next
 
-            ' The lookups are filled before the navigator is bound, so bound values have data
-            ' sources to resolve against.
-            loaddata()
+            ' When a firm is already chosen, the lookups are filled before the navigator is bound,
+            ' so bound values have data sources to resolve against.
+            If lefirmname.EditValue IsNot Nothing Then loaddata()
             LoadListGridQryWise(EkycBrokGenId)
             WaitForm.Instance.Visible = False
             LD_LayOutFileLoad(Me)
