@@ -74,6 +74,7 @@ Partial Public Class frmAcEkycBrokerageScheme
             WaitForm.Instance(key_ID_CheckSum, Me) = True
             Dim strParameter As New ArrayList
             Dim ArrSql As New ArrayList
+            Try
             ' Each entry is a key prefix joined to its value, with File_SysOption first. A new
             ' scheme starts with every review status set to in progress.
             With ArrSql
@@ -97,8 +98,10 @@ Partial Public Class frmAcEkycBrokerageScheme
                 .Add(Key_DocValidateStatusTL & key_ID_In_Progress)
                 .Add(Key_DocValidateStatusIT & key_ID_In_Progress)
             End With
+            Finally
             ' The wait form is closed before the procedure call runs, not after it.
             WaitForm.Instance(key_ID_CheckSum, Nothing) = False
+            End Try
             Dim strsql As String = CStr(setEXECQueryValue(procedure_PKG_EKYC_TEMP_INSERT_EKYC, ArrSql, objRetriveData, objClientVar, arrConnectionInfo(0), 1))
             Dim strarray() As String = Split(strsql, constToken4, -1, CompareMethod.Text)
             ' The first two characters of the reply carry the status; on failure the rest of the
