@@ -80,7 +80,7 @@ Partial Public Class frmAccCategoryMaster
                 If Val(Regex.Match(ex.StackTrace, ".frm", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
                     ' Everything after the match index plus 6 is converted to Integer as the line
                     ' number; a match at index 40 gives the text from index 46.
-                    line = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ".frm", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    line = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ".frm", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             Dim result As DialogResult = XtraMessageBox.Show(Me, "Error Message : " + ex.Message + ControlChars.CrLf + "   Error Method  : " + System.Reflection.MethodInfo.GetCurrentMethod().Name + _
@@ -138,7 +138,7 @@ Partial Public Class frmAccCategoryMaster
             Dim line As Integer
             If Regex.IsMatch(ex.StackTrace, ".frm", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, ".frm", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    line = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ".frm", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    line = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ".frm", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             Dim result As DialogResult = XtraMessageBox.Show(Me, "Error Message : " + ex.Message + ControlChars.CrLf + "   Error Method  : " + System.Reflection.MethodInfo.GetCurrentMethod().Name + _
