@@ -86,7 +86,7 @@ Partial Public Class frmAccCategoryMaster
     End Sub
 
     Private Sub mhFind_Click() Handles Me.FindClicked
-        Dim lcBrowFrm As New FrmCommonBrowse
+        Using lcBrowFrm As New FrmCommonBrowse
         Dim lcSqlStr, lcRetSring As String
         Dim lcDialogResult As DialogResult
 
@@ -110,6 +110,7 @@ Partial Public Class frmAccCategoryMaster
         ' row.
         DNFillDisplay.Position = lcBrowFrm.pnNetPosition
         grVwAccCategoryMast.FocusedRowHandle = lcBrowFrm.pnNetPosition
+        End Using
 
     End Sub
 
@@ -149,9 +150,9 @@ Partial Public Class frmAccCategoryMaster
             lcQuestion.Add(ToQuotedSqlLiteral(ctxtIndReviewPeriod.Text.Trim))
             lcQuestion.Add(ToQuotedSqlLiteral(ctxtNonIndReviewPeriod.Text.Trim))
             lcEffectivedate = dtxtEffectivedate.DateTime
-            ' This uses the current culture's month abbreviation. For example, 5 March 2024
-            ' becomes '05-Mar-2024' under an English culture.
-            lcQuestion.Add("'" + lcEffectivedate.ToString("dd-MMM-yyyy") + "'")
+            ' This uses the invariant culture's month abbreviation. For example, 5 March 2024
+            ' becomes '05-Mar-2024' under any culture.
+            lcQuestion.Add("'" + lcEffectivedate.ToString("dd-MMM-yyyy", Globalization.CultureInfo.InvariantCulture) + "'")
             lcQuestion.Add(ToQuotedSqlLiteral(ccboIndDocRequired.Text.Trim))
             lcQuestion.Add(ToQuotedSqlLiteral(ccboNonIndDocRequired.Text.Trim))
             WaitForm.Instance.WaitLabel = Nothing
