@@ -171,7 +171,7 @@ Partial Public Class frmAccCategoryMaster
     End Sub
     Private Sub grVwAccCategoryMast_Click(sender As Object, e As EventArgs) Handles grConAccCategoryMast.Click
         Dim lnRownumber As Integer = Me.grVwAccCategoryMast.GetFocusedDataSourceRowIndex
-        If lnRownumber > 0 Then
+        If lnRownumber >= 0 Then
             DNFillDisplay.Position = grVwAccCategoryMast.GetFocusedDataSourceRowIndex()
             FillFindClick(gDtsGrid.Rows(lnRownumber).Item(0).ToString)
         End If
