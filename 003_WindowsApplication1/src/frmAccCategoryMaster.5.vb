@@ -14,8 +14,8 @@ Public Class frmAccCategoryMaster
     Dim moLdcommFunc As New LDcommonFunctions
 
     ''' <summary>
-    ''' Mode sent to the procedure as iuact: I = add, U = edit, D = delete, R = refresh, S = search,
-    ''' X = save prompt answered No or Cancel.
+    ''' Mode sent to the procedure as iuact: I = add, U = edit, D = delete, R = refresh or saved,
+    ''' S = search, X = save prompt answered Cancel.
     ''' </summary>
     Dim mCucat As String
     Private Delegate Sub frmAddEventHandler()
@@ -54,7 +54,6 @@ Public Class frmAccCategoryMaster
     Private Sub frmAccCategoryMaster_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(Keys.Escape) Then
             ' Escape asks the user before clearing; answering No leaves the form as it is.
-            mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -101,11 +100,12 @@ Public Class frmAccCategoryMaster
             Next
             WaitForm.Instance("Loading...") = False
         Catch ex As Exception
+            WaitForm.Instance("Loading...") = False
             ' The line number is the text after ":line " in the stack trace. It stays 0 when the
             ' trace has no line information.
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrorLine = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnErrorLine = Val(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnErrorLine, "ZENSATRO Error")
@@ -187,7 +187,7 @@ Public Class frmAccCategoryMaster
         Catch ex As Exception
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrorLine = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnErrorLine = Val(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnErrorLine, "ZENSATRO Error")
@@ -219,7 +219,7 @@ Public Class frmAccCategoryMaster
         Catch ex As Exception
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrorLine = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnErrorLine = Val(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnErrorLine, "ZENSATRO Error")
@@ -252,7 +252,7 @@ Public Class frmAccCategoryMaster
         Catch ex As Exception
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrorLine = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnErrorLine = Val(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnErrorLine, "ZENSATRO Error")
@@ -424,6 +424,7 @@ Public Class frmAccCategoryMaster
             Next
 
             FillDNFillDisplay()
+            FillGrid()
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
@@ -480,12 +481,12 @@ Public Class frmAccCategoryMaster
             FillGrid()
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
+            mCucat = "R"
             DNFillDisplay.Enabled = True
         ElseIf lcResult = vbNo Then
             moLdcommFunc.LD_EnableChange(Me, True)
             ' Declining keeps edit mode; the code is editable again only when adding.
             ctxtCategoryCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf lcResult = MsgBoxResult.Cancel Then
             ' Cancel drops the unsaved values and reloads the list and the record from the
             ' database.
@@ -614,8 +615,9 @@ Public Class frmAccCategoryMaster
     End Sub
 
     Private Sub grConAccCategoryMast_Click(sender As Object, e As EventArgs) Handles grConAccCategoryMast.Click
+        If mCucat = "I" Or mCucat = "U" Then Exit Sub
         Dim rowindex As Integer = grVwAccCategoryMast.GetFocusedDataSourceRowIndex()
-        If rowindex > 0 Then
+        If rowindex >= 0 Then
             DNFillDisplay.Position = grVwAccCategoryMast.GetFocusedDataSourceRowIndex()
             DisplayRecords(moDataTable.Rows(rowindex).Item(0).ToString)
         End If
@@ -626,6 +628,7 @@ Public Class frmAccCategoryMaster
     ''' when no data row is focused, for example on the auto-filter row.
     ''' </summary>
     Private Sub grVwAccCategoryMast_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwAccCategoryMast.FocusedRowChanged, grVwAccCategoryMast.FocusedRowChanged
+        If mCucat = "I" Or mCucat = "U" Then Exit Sub
         Dim rowindex As Integer = grVwAccCategoryMast.GetFocusedDataSourceRowIndex()
         If rowindex >= 0 Then
             DNFillDisplay.Position = rowindex
@@ -639,6 +642,7 @@ Public Class frmAccCategoryMaster
             ' add/edit, so typing those letters into a field does not move the record.
             If mCucat = "I" Or mCucat = "U" Then
                 If e.KeyCode = Keys.Escape Then
+                    e.SuppressKeyPress = True
                     RaiseEvent frmRefresh()
                 End If
             Else

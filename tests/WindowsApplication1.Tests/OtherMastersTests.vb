@@ -297,6 +297,24 @@ Public Class OtherMastersTests
         End Try
     End Sub
 
+    ''' <summary>A master's Save answered No keeps the new record in the fields, and the next Save adds it.</summary>
+    <Theory>
+    <InlineData("mnuAccCategoryMaster", "frmAccCategoryMaster", "ctxtCategoryCode", "ctxtCategoryDesc", "select ccategorydesc from tblclacccategory where ccategorycode = 'MID'")>
+    <InlineData("mnuBillCategoryMaster", "frmBillCategoryMaster", "ctxtBillCatCode", "ctxtBillCatDesc", "select cbillcategory from tblclbillcategory where cbillcode = 'MID'")>
+    Public Sub SaveAnsweredNoThenYesAddsTheRecord(item As String, screenName As String, codeBox As String, descBox As String, stored As String)
+        Dim opened = Me.Opened(item, screenName)
+        Try
+            Click(opened.Screen, "Add")
+            Type(opened.Screen, codeBox, "MID")
+            Type(opened.Screen, descBox, "Medium")
+            Assert.Equal({"Do You Want To Save"}, Click(opened.Screen, "Save", answer:=DialogResult.No))
+            Assert.Equal(2, Click(opened.Screen, "Save").Count)
+            Assert.Equal("Medium", CStr(Rows(stored).Rows(0)(0)))
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>A click on an employee's row in the list shows that employee, whom Delete then removes.</summary>
     <Fact>
     Public Sub EmployeeRowClickShowsThatEmployeeForDelete()
