@@ -208,9 +208,17 @@ Public Class frmAccountMerging
 
                     ZensatroShowMessage(lcReturnMsg, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                 Else
-                    ' Only row handle 0 is sent, which is the first row in the view's current
-                    ' sort. The SEL ticks are not read.
-                    SQLstring += Me.grVwAccSpliting.GetRowCellValue(0, "ncommonclientnumber").ToString.Trim
+                    ' The first row whose SEL box is ticked is sent; row handle 0, the first row in
+                    ' the view's current sort, when none is ticked.
+                    Me.grVwAccSpliting.PostEditor()
+                    For lnRow As Integer = 0 To Me.grVwAccSpliting.RowCount - 1
+                        Dim loSel As Object = Me.grVwAccSpliting.GetRowCellValue(lnRow, "SEL")
+                        If loSel IsNot Nothing AndAlso Not IsDBNull(loSel) AndAlso CBool(loSel) Then
+                            SQLstring = Me.grVwAccSpliting.GetRowCellValue(lnRow, "ncommonclientnumber").ToString.Trim
+                            Exit For
+                        End If
+                    Next
+                    If SQLstring = "" Then SQLstring = Me.grVwAccSpliting.GetRowCellValue(0, "ncommonclientnumber").ToString.Trim
                     With loArrayList
                         .Add("oresult¥O¥C¥")
                         .Add("icuact¥I¥C¥U")

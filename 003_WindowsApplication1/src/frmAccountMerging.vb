@@ -136,9 +136,19 @@ Public Class frmAccountMerging
                     ErrMsg = strActMerge.ToString.Replace("<AuditTrail>", "").Replace("</AuditTrail>", "").Trim
                     ShowMessage(ErrMsg, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                 Else
-                    ' Only the AccountNumber in row 0 is sent, and the Seletcted check state is
-                    ' not read here. The grid must hold at least one row when Save is pressed.
-                    strselectedaccnt = strselectedaccnt & grVwAccSpliting.GetRowCellValue(0, "AccountNumber").ToString.Trim
+                    ' The AccountNumber of the first row whose Seletcted box is checked is sent;
+                    ' row 0 is used when none is checked. The grid must hold at least one row when Save is pressed.
+                    grVwAccSpliting.PostEditor()
+                    For i As Integer = 0 To grVwAccSpliting.RowCount - 1
+                        Dim sel As Object = grVwAccSpliting.GetRowCellValue(i, "Seletcted")
+                        If sel IsNot Nothing AndAlso Not IsDBNull(sel) AndAlso CBool(sel) Then
+                            strselectedaccnt = grVwAccSpliting.GetRowCellValue(i, "AccountNumber").ToString.Trim
+                            Exit For
+                        End If
+                    Next
+                    If strselectedaccnt = "" Then
+                        strselectedaccnt = grVwAccSpliting.GetRowCellValue(0, "AccountNumber").ToString.Trim
+                    End If
                     Dim strAcsplit As String()
                     With arrLstAccount
                         .Add("")
@@ -160,6 +170,7 @@ Public Class frmAccountMerging
 
             End If
         Catch ex As Exception
+            WaitForm.Instance("Updating the data.") = False
             Process_err(ex, Me)
         End Try
     End Sub
