@@ -79,8 +79,8 @@ Public Class frmAddBulkMasters
 
                 Dtable = generalmodule.GetDataTable(strSQLQuery)
                 If Dtable IsNot Nothing Then
+                    Me.grConSelect.DataSource = Dtable
                     If Dtable.Rows.Count > 0 Then
-                        Me.grConSelect.DataSource = Dtable
                         Me.grvwSelect.OptionsBehavior.Editable = True
                         ' Name is read-only, but Code stays editable because its value is sent to
                         ' the stored procedure. Code starts empty for every row.
@@ -246,7 +246,7 @@ Public Class frmAddBulkMasters
                 Exit Sub
             End If
 
-            If e.PrevFocusedColumn.FieldName = "Code" Then
+            If e.PrevFocusedColumn IsNot Nothing AndAlso e.PrevFocusedColumn.FieldName = "Code" Then
                 mCucat = grvwSelect.GetRowCellValue(grvwSelect.FocusedRowHandle, "Code").ToString.Trim
                 mString = mcoption
             End If
