@@ -47,7 +47,7 @@ Public Class frmAddBulkMasters
                 sqlsp = objClsCompanySpecificMaster.getaddbulkmasters(gUsername, 1, mcoption, Nothing)
                 Gettrans = clsObject.GetTranscationSp(sqlsp, Nothing)
 
-                ' On a Nothing or empty result the grid keeps whatever it was bound to before.
+                ' On a Nothing or empty result the grid is bound to that result, so no earlier rows remain.
                 If Not Gettrans Is Nothing Then
                     If Gettrans.Rows.Count > 0 Then
                         grConSelect.DataSource = Gettrans
@@ -61,7 +61,11 @@ Public Class frmAddBulkMasters
                         col.ColumnEdit = RepositoryCheckEdit
 
                         clsObject.GridFunctionalityDisplay(grvwSelect)
+                    Else
+                        grConSelect.DataSource = Gettrans
                     End If
+                Else
+                    grConSelect.DataSource = Nothing
                 End If
             Catch ex As Exception
                 clsObject.LDErrMsg(ex, Me)
@@ -198,7 +202,7 @@ Public Class frmAddBulkMasters
     Private Sub grvwSelect_FocusedColumnChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grvwSelect.FocusedColumnChanged
         Try
             If grvwSelect.FocusedRowHandle < 0 Then Exit Sub
-            If e.PrevFocusedColumn.FieldName = ControlChars.Quote Then
+            If e.PrevFocusedColumn IsNot Nothing AndAlso e.PrevFocusedColumn.FieldName = ControlChars.Quote Then
                 Dim cValue As String = (grvwSelect.GetRowCellValue(grvwSelect.FocusedRowHandle, ControlChars.Quote)).ToString.Trim
                 Dim cvaluecomp As String = mcoption
             End If
