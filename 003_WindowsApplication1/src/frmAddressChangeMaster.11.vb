@@ -128,9 +128,9 @@ Partial Public Class frmAddressChangeMaster
                     ctxtcdslEmailforSMS.Text = dtClientDetails.Rows(0)(fCDSLSchema("client_master", "emailforsms")).ToString().Trim()
                     ctxtcdslmobile2.Text = dtClientDetails.Rows(0)(fCDSLSchema("client_master", "mobile2")).ToString().Trim()
                     ctxtcdslmobile3.Text = dtClientDetails.Rows(0)(fCDSLSchema("client_master", "mobile3")).ToString().Trim()
-                    ' This second assignment compares the untrimmed value and overrides the
-                    ' trimmed check above, so a value with padding ends up unchecked.
-                    chkSmartRegIndicator.Checked = IIf(dtClientDetails.Rows(0)(fCDSLSchema("client_master", "smartregflag")).ToString() = cTrue, CheckState.Checked, CheckState.Unchecked)
+                    ' This second assignment compares the trimmed value and gives the same
+                    ' result as the trimmed check above.
+                    chkSmartRegIndicator.Checked = IIf(dtClientDetails.Rows(0)(fCDSLSchema("client_master", "smartregflag")).ToString().Trim() = cTrue, CheckState.Checked, CheckState.Unchecked)
 
                     ' A null or blank CasMode falls back to cZeroStr, so the lookup always
                     ' receives a value.
