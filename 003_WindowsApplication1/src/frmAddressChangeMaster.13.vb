@@ -118,7 +118,7 @@ Partial Public Class frmAddressChangeMaster
                     tag = "1402097"
                 Case "lecdslservicebranch"
                     tag = "1402106"
-                Case "lecdslservicebranch"
+                Case "lensdlservicebranch"
                     tag = "1402115"
                 Case "2841523"
                     tag = "4731512"
