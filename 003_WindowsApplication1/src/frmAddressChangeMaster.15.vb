@@ -42,15 +42,17 @@ Partial Public Class frmAddressChangeMaster
             End If
             ' Reconfirmation is asked only of users with RW access. If it is not verified, focus
             ' returns and the duplicate checks are skipped.
-            If ctxtGencorreemail.Text.ToString.Trim() <> "" And gstraccess = "RW" Then
-                Dim frmRC As New frmReconfirmData
-                frmRC.mcoption = "EMAILID"
-                frmRC.mcvalue = ctxtGencorreemail.Text.ToString.Trim()
-                frmRC.ShowDialog(Me)
-                If frmRC.pbverified = False Then
-                    ctxtGencorreemail.Focus()
-                    Exit Sub
-                End If
+            If sender.Text.ToString.Trim() <> "" And gstraccess = "RW" Then
+                Using frmRC As New frmReconfirmData
+                    frmRC.mcoption = "EMAILID"
+                    frmRC.mcvalue = sender.Text.ToString.Trim()
+                    frmRC.ShowDialog(Me)
+                    If frmRC.pbverified = False Then
+                        e.Cancel = True
+                        sender.Focus()
+                        Exit Sub
+                    End If
+                End Using
             End If
             ' Category lookup runs only for these client types, when mnadd has its 1 bit set (1,
             ' 3, 5, 7) and the field's value is "7".
@@ -72,7 +74,7 @@ Partial Public Class frmAddressChangeMaster
                 ' bit (2, 3, 6, 7) picks mode 3, else mode 1. For example, mnadd = 6 runs only the
                 ' mode 2 check.
                 If mnadd = 4 Or mnadd = 5 Or mnadd = 6 Or mnadd = 7 Then
-                    mcdupclientcode = mobjclsAssetsSecDetails.getDuplicateEmailMobile(gagencycodes, 2, "EMAILID", ctxtGencorreemail.Text.ToString().Trim, mccategoryCode, ctxtclientcode.Text.Trim, mcaddrowid, "", gcsqlmode)
+                    mcdupclientcode = mobjclsAssetsSecDetails.getDuplicateEmailMobile(gagencycodes, 2, "EMAILID", sender.Text.ToString().Trim, mccategoryCode, ctxtclientcode.Text.Trim, mcaddrowid, "", gcsqlmode)
                     dtdupclient = CreateDataTable(mcdupclientcode, gcsqlmode)
                     dtdupclient.Dispose()
 
@@ -84,16 +86,17 @@ Partial Public Class frmAddressChangeMaster
                         frmduplication.grConClient.DataSource = dtdupclient
                         frmduplication.StartPosition = FormStartPosition.CenterParent
                         Dim fdialogResult As DialogResult = frmduplication.ShowDialog(Me)
+                        frmduplication.Dispose()
 
                         ' A duplicate does not block entry. Answering No returns focus to the
                         ' field and skips the checks below.
                         If XtraMessageBox.Show("Continue Enter Email ID", gcustmsgcaption & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
-                            ctxtGencorreemail.Focus()
+                            sender.Focus()
                             Exit Sub
                         End If
                     End If
                 ElseIf mnadd = 2 Or mnadd = 3 Or mnadd = 6 Or mnadd = 7 Then
-                    mcdupclientcode = mobjclsAssetsSecDetails.getDuplicateEmailMobile(gagencycodes, 3, "EMAILID", ctxtGencorreemail.Text.ToString().Trim, mccategoryCode, ctxtclientcode.Text.Trim, mcaddrowid, "", gcsqlmode)
+                    mcdupclientcode = mobjclsAssetsSecDetails.getDuplicateEmailMobile(gagencycodes, 3, "EMAILID", sender.Text.ToString().Trim, mccategoryCode, ctxtclientcode.Text.Trim, mcaddrowid, "", gcsqlmode)
                     dtdupclient = CreateDataTable(mcdupclientcode, gcsqlmode)
                     dtdupclient.Dispose()
 
@@ -105,13 +108,14 @@ Partial Public Class frmAddressChangeMaster
                         frmduplication.grConClient.DataSource = dtdupclient
                         frmduplication.StartPosition = FormStartPosition.CenterParent
                         frmduplication.ShowDialog(Me)
+                        frmduplication.Dispose()
                         If XtraMessageBox.Show("Continue Enter Email ID", gcustmsgcaption & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
-                            ctxtGencorreemail.Focus()
+                            sender.Focus()
                             Exit Sub
                         End If
                     End If
                 Else
-                    mcdupclientcode = mobjclsAssetsSecDetails.getDuplicateEmailMobile(gagencycodes, 1, "EMAILID", ctxtGencorreemail.Text.ToString().Trim, mccategoryCode, ctxtclientcode.Text.Trim, mcaddrowid, "", gcsqlmode)
+                    mcdupclientcode = mobjclsAssetsSecDetails.getDuplicateEmailMobile(gagencycodes, 1, "EMAILID", sender.Text.ToString().Trim, mccategoryCode, ctxtclientcode.Text.Trim, mcaddrowid, "", gcsqlmode)
                     dtdupclient = CreateDataTable(mcdupclientcode, gcsqlmode)
                     dtdupclient.Dispose()
 
@@ -124,8 +128,9 @@ Partial Public Class frmAddressChangeMaster
                         frmduplication.grConClient.DataSource = dtdupclient
                         frmduplication.StartPosition = FormStartPosition.CenterParent
                         Dim fdialogResult As DialogResult = frmduplication.ShowDialog(Me)
+                        frmduplication.Dispose()
                         If XtraMessageBox.Show("Continue Enter Email ID", gcustmsgcaption & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
-                            ctxtGencorreemail.Focus()
+                            sender.Focus()
                             Exit Sub
                         End If
                     End If
@@ -141,7 +146,7 @@ Partial Public Class frmAddressChangeMaster
                     mcdupclientcode = "select ClientCode, ClientName from ClientMaster"
                     ' Both sides are upper-cased so the match ignores case. Doubling single quotes
                     ' keeps the address inside the SQL literal.
-                    mcdupclientcode = mcdupclientcode + " where upper(EmailId) = '" + ctxtGencorreemail.Text.ToString().Trim().ToUpper().Replace("'", "''") + "'"
+                    mcdupclientcode = mcdupclientcode + " where upper(EmailId) = '" + sender.Text.ToString().Trim().ToUpper().Replace("'", "''") + "'"
                     ' In SQL mode 1 the text gets a random suffix and is logged in plain form
                     ' before it is encrypted.
                     If gcsqlmode = 1 Then
