@@ -42,11 +42,9 @@ Partial Public Class frmAddressChangeMaster
             ' Only the U and UA process modes restrict the characters in client code and
             ' correspondence city.
             If Check_Multi_Selection = cst_process_U Or Check_Multi_Selection = cst_process_UA Then
-                Dim valid As New clsValidate.CustomValidationRule
-
                 ' Input that fails the pattern is rejected by restoring the old value. The range
                 ' A-z also takes in the few symbol characters that sit between Z and a.
-                If valid.Validate(sender, e.NewValue, sender.Name.Substring, "[A-z\d\-_\s]+", False) = False Then
+                If Not System.Text.RegularExpressions.Regex.IsMatch(CStr(e.NewValue), "^[A-z\d\-_\s]*$") Then
                     e.NewValue = e.OldValue
                 End If
             End If
