@@ -41,7 +41,9 @@ Partial Public Class frmAddressChangeMaster
                 fv.mcoption = "frmclientdetails_mobilevalidation"
                 fv.mcvalue = ctxtGenMobileNo.Text.ToString().Trim()
                 fv.ShowDialog(Me)
+                fv.Dispose()
                 If fv.pbverified = False Then
+                    e.Cancel = True
                     ctxtGenMobileNo.Focus()
                     Exit Sub
                 End If
@@ -81,6 +83,7 @@ Partial Public Class frmAddressChangeMaster
                         fc.grConClient.DataSource = dtduplicateCheck
                         fc.StartPosition = FormStartPosition.CenterParent
                         Dim results As DialogResult = fc.ShowDialog(Me)
+                        fc.Dispose()
                         dr = XtraMessageBox.Show("Duplicate Mobile Number, entered. Do you want to edit?", "Equity_New " + Text, MessageBoxButtons.YesNo)
                         If dr = Windows.Forms.DialogResult.No Then
                             ctxtGenMobileNo.Focus()
@@ -99,6 +102,7 @@ Partial Public Class frmAddressChangeMaster
                             fc.grConClient.DataSource = dtduplicateCheck
                             fc.StartPosition = FormStartPosition.CenterParent
                             Dim results As DialogResult = fc.ShowDialog(Me)
+                            fc.Dispose()
                             dr = XtraMessageBox.Show("Duplicate Mobile Number, entered. Do you want to edit?", "Equity_New " + Text, MessageBoxButtons.YesNo)
                             If dr = Windows.Forms.DialogResult.No Then
                                 ctxtGenMobileNo.Focus()
@@ -118,6 +122,7 @@ Partial Public Class frmAddressChangeMaster
                         fc.grConClient.DataSource = dtduplicateCheck
                         fc.StartPosition = FormStartPosition.CenterParent
                         Dim results As DialogResult = fc.ShowDialog(Me)
+                        fc.Dispose()
                         dr = XtraMessageBox.Show("Duplicate Mobile Number, entered. Do you want to edit?", "Equity_New " + Text, MessageBoxButtons.YesNo)
                         If dr = Windows.Forms.DialogResult.No Then
                             ctxtGenMobileNo.Focus()
@@ -131,7 +136,7 @@ Partial Public Class frmAddressChangeMaster
                 If selclientsearchrows = "1" Or selclientsearchrows = "3" Or selclientsearchrows = "5" Or selclientsearchrows = "7" Then
                     Dim wherecndn As String = String.Empty
                     wherecndn = "SELECT * FROM CCM_MobileUpdateLog"
-                    wherecndn = wherecndn & " WHERE CC_Mobile2='" & ctxtGenMobileNo.Text.ToString().Trim().Replace("'", "''") & "');"
+                    wherecndn = wherecndn & " WHERE CC_Mobile2='" & ctxtGenMobileNo.Text.ToString().Trim().Replace("'", "''") & "'"
                     If ClientConnection = 1 Then
                         randomNumber = Rnd()
                         wherecndn = wherecndn & " AND rnd='" & randomNumber
