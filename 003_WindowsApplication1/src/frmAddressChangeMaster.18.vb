@@ -60,6 +60,12 @@ Partial Public Class frmAddressChangeMaster
             chkldFamilyFlag.Enabled = True
             ctxtmobileauthperson.Enabled = True
             ctxtemailauthperson.Enabled = True
+        Else
+            leldEmailFamily.Enabled = False
+            leldmobilefamily.Enabled = False
+            chkldFamilyFlag.Enabled = False
+            ctxtmobileauthperson.Enabled = False
+            ctxtemailauthperson.Enabled = False
         End If
         ' The e-mail verified flag is switched with the e-mail fields, not with the contact
         ' section.
@@ -381,9 +387,11 @@ Partial Public Class frmAddressChangeMaster
                 New_Click()
             End If
         Catch ex As Exception
-            ' Any exception from validation, lookup or sending is logged here and not shown to the
+            ' Any exception from validation, lookup or sending is logged here and shown to the
             ' user. Whatever state the form had at that point stays as it was.
             CCMSClientMaster.LogError(ex, Nothing)
+            WaitForm.Instance("", Me) = False
+            XtraMessageBox.Show(ex.Message, VB_NET.clsGeneral.WindowCaption & " " & Me.Text)
 
 
         End Try
