@@ -272,7 +272,7 @@ Partial Public Class frmAddressChangeMaster
                 arrSQLLD.Add("[vcSmartRegSubscriptionFlag]" & sSmart)
 
                 ' An empty CAS mode is sent as ALLMOB.
-                arrSQLLD.Add("[vcCasModeMobile]" & IIf(leCasMode.EditValue.ToString().Trim() = "", "ALLMOB", leCasMode.EditValue.ToString()))
+                arrSQLLD.Add("[vcCasModeMobile]" & IIf(Convert.ToString(leCasMode.EditValue).Trim() = "", "ALLMOB", Convert.ToString(leCasMode.EditValue)))
                 ' Option Compare Text makes this comparison case-insensitive, so "allmob" also
                 ' counts as ALLMOB and is sent as 0, the same as an empty selection.
                 arrSQLLD.Add("[vcAnnualReport]" & IIf(IsNothing(leAnnualReport.EditValue) OrElse leAnnualReport.EditValue.ToString() = "ALLMOB", 0, leAnnualReport.EditValue))
@@ -402,7 +402,7 @@ Partial Public Class frmAddressChangeMaster
                 Dim sSmart = IIf(chkSmartRegIndicator.Checked, "1", "0")
                 arrSQLCDSLONLY.Add("[vcSmartRegSubscriptionFlag]" & sSmart)
 
-                arrSQLCDSLONLY.Add("[vcCasModeMobile]" & IIf(leCasMode.EditValue.ToString().Trim() = "", "ALLMOB", leCasMode.EditValue.ToString()))
+                arrSQLCDSLONLY.Add("[vcCasModeMobile]" & IIf(Convert.ToString(leCasMode.EditValue).Trim() = "", "ALLMOB", Convert.ToString(leCasMode.EditValue)))
                 arrSQLCDSLONLY.Add("[vcAnnualReport]" & IIf(IsNothing(leAnnualReport.EditValue) OrElse leAnnualReport.EditValue.ToString() = "ALLMOB", 0, leAnnualReport.EditValue))
 
                 Dim sStatementFlag = IIf(chkStatementFlag.Checked, "1", "0")
