@@ -24,13 +24,12 @@ Partial Public Class frmAddressChangeMaster
                     Dim cdt = getdatatable(csqlstring, cgenentrydate)
 
                     .Properties.datasource = cdt.DefaultView
-                    .Properties.checkedoption = False
                     .Properties.searchmode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
                     .Properties.showdropdown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
-                    .Properties.caseumvalue = New DevExpress.Utils.KeyShortcut(Keys.Space)
+                    .Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
                     ' The same field serves as display and value, so the edit value is the shown
                     ' text itself.
-                    .Properties.columns.addvisible(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(e_nbcusd, 30, e_nbcusd))
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(e_nbcusd, 30, e_nbcusd))
                     .Properties.displaymember = e_nbcusd
                     .Properties.valuemember = e_nbcusd
                 End If
@@ -287,6 +286,7 @@ Partial Public Class frmAddressChangeMaster
                 With lefhkraAnnualIncome
                     .Properties.datasource = cdt.DefaultView
                     .Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+                    .Properties.Columns.Clear()
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(e_nbcauvalue, 20, e_nbcauvalue))
 
                     ' The id column is needed as the value member but is hidden below. Users see
