@@ -53,7 +53,7 @@ Partial Public Class frmAddressChangeMaster
         Dim returnval As Boolean = False
         ' The correspondence state wins, and the permanent state is used only when the
         ' correspondence state is blank.
-        If leGencorrestate.EditValue.Trim <> "" Then
+        If Convert.ToString(leGencorrestate.EditValue).Trim <> "" Then
             strstate = leGencorrestate.EditValue
         Else
             strstate = leGenpermstate.EditValue
@@ -89,7 +89,7 @@ Partial Public Class frmAddressChangeMaster
         Dim strstate As String = ""
         Dim returnval As Boolean = False
         ' The correspondence state wins over the permanent state.
-        If ctxtcdslcorrstate.EditValue.Trim <> "" Then
+        If Convert.ToString(ctxtcdslcorrstate.EditValue).Trim <> "" Then
             strstate = ctxtcdslcorrstate.EditValue
         Else
             strstate = ctxtcdslpermanentstate.EditValue
@@ -123,7 +123,7 @@ Partial Public Class frmAddressChangeMaster
         Dim strstate As String = ""
         Dim returnval As Boolean = False
         ' The local state picker wins, and the foreign state is used only when it is blank.
-        If lensdlstate.EditValue.Trim <> "" Then
+        If Convert.ToString(lensdlstate.EditValue).Trim <> "" Then
             strstate = lensdlstate.EditValue
         Else
             strstate = lensdlforeignstate.EditValue
