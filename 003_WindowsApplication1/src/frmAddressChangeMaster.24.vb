@@ -164,7 +164,7 @@ Partial Public Class frmAddressChangeMaster
 
             ' The F2 city search is offered only when the selected correspondence state is not
             ' "JK". Under Option Compare Text this comparison ignores case.
-            If UCase(Trim(Me.leGencorrestate.EditValue.ToString)) <> "JK" Then
+            If UCase(Trim(Convert.ToString(Me.leGencorrestate.EditValue))) <> "JK" Then
                 If e.KeyCode = Keys.F2 Then
                     gstrSQL = gstrSearchBranch
                     gstrFormcaption = UCase(Me.leGencorrestate.Text)
@@ -184,6 +184,8 @@ Partial Public Class frmAddressChangeMaster
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
+        Finally
+            objSearch.Dispose()
         End Try
     End Sub
 
@@ -195,7 +197,7 @@ Partial Public Class frmAddressChangeMaster
             End If
 
             ' This mirrors the correspondence handler, using the permanent-address state.
-            If UCase(Trim(Me.leGenpermstate.EditValue.ToString)) <> "JK" Then
+            If UCase(Trim(Convert.ToString(Me.leGenpermstate.EditValue))) <> "JK" Then
                 If e.KeyCode = Keys.F2 Then
                     gstrSQL = gstrSearchBranch
                     gstrFormcaption = UCase(Me.leGenpermstate.Text)
@@ -211,6 +213,8 @@ Partial Public Class frmAddressChangeMaster
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
+        Finally
+            objSearch.Dispose()
         End Try
     End Sub
 End Class
