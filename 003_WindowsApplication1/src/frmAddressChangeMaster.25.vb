@@ -35,7 +35,7 @@ Partial Public Class frmAddressChangeMaster
         strfieldname = CStr(locontrol.tag)
 
         Try
-            frmObj = New frmCommonSearch
+            frmObj = Nothing
             Try
                 ' With no message user, no search is shown and nothing on the form changes.
                 If strmsguser = "" Then
@@ -112,6 +112,8 @@ Partial Public Class frmAddressChangeMaster
                 frmc = Nothing
             Catch ex As System.Exception
                 gProcessError(ex, Nothing)
+            Finally
+                If frmObj IsNot Nothing Then frmObj.Dispose()
             End Try
         Catch ex As System.Exception
             gProcessError(ex, Nothing)
@@ -184,6 +186,7 @@ Partial Public Class frmAddressChangeMaster
                         frmobj.grConClient.DataSource = dtTable
                         frmobj.StartPosition = FormStartPosition.CenterParent
                         locres = frmobj.ShowDialog(Me)
+                        frmobj.Dispose()
                         ' Answering No moves focus to the general mobile box and skips the
                         ' message-history check below.
                         If XtraMessageBox.Show("Do U Want To Open Again ?", "Strikers Accounts" + Me.Text, MessageBoxButtons.YesNo) = DialogResult.No Then
