@@ -66,7 +66,7 @@ Partial Public Class frmAddressChangeMaster
         Dim dataMemberCamp As String = ""
         Try
             With leAnnualReport
-                If result = "" Then
+                If .Properties.DataSource Is Nothing Then
                     result = objMasterLookup.getAnnualreportLookup(gstrCompanyID, 1, gstrClientLocation)
 
                     Dim dt As DataTable = getDataTable(result, gstrClientLocation)
@@ -127,6 +127,7 @@ Partial Public Class frmAddressChangeMaster
                     FC.grConClient.DataSource = dt
                     FC.StartPosition = FormStartPosition.CenterParent
                     Dim oDiaResult1 As DialogResult = FC.ShowDialog(Me)
+                    FC.Dispose()
                     If XtraMessageBox.Show("Would You Like To Continue ...?", "CDSL Address Change: " & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                         ctxtGenMobileNo.Focus()
                     Else
@@ -156,6 +157,7 @@ Partial Public Class frmAddressChangeMaster
                 FC.grConClient.DataSource = dt
                 FC.StartPosition = FormStartPosition.CenterParent
                 Dim oDiaResult1 As DialogResult = FC.ShowDialog(Me)
+                FC.Dispose()
                 If XtraMessageBox.Show("Would You Like To Continue ...?", "CDSL Address Change: " & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                     ctxtGencorreemail.Focus()
                     Exit Sub
@@ -170,10 +172,12 @@ Partial Public Class frmAddressChangeMaster
             fc.mcoption = "404"
             fc.mcvalue = ctxtcdslEmailforSMS.Text.ToString.Trim()
             Dim rslt As DialogResult = fc.ShowDialog(Me)
+            fc.Dispose()
 
             ' The dialog's return value is ignored; only pbverified decides. An unverified e-mail
-            ' sends focus back here, but e.Cancel is never set, so the value is still kept.
+            ' cancels validation and sends focus back here.
             If fc.pbverified = False Then
+                e.Cancel = True
                 ctxtcdslEmailforSMS.Focus()
             Else
 
