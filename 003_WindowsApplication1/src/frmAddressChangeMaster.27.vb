@@ -47,11 +47,13 @@ Partial Public Class frmAddressChangeMaster
                 ' The grid lists the clients that share the e-mail. Closing it leads straight to
                 ' the cancel question.
                 Dim form As System.Windows.Forms.DialogResult = frm.ShowDialog(Me)
+                frm.Dispose()
 
 
-                ' Answering No refocuses the field and returns, which skips reconfirmation.
-                ' Answering Yes keeps the text and goes on to reconfirmation.
-                If DevExpress.XtraEditors.XtraMessageBox.Show("Do you want to cancel the CORR E-mailId?", "Duplicate CORR E-mailId " & Me.Text, System.Windows.Forms.MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.No Then
+                ' Answering Yes clears the field, refocuses it and returns, which skips reconfirmation.
+                ' Answering No keeps the text and goes on to reconfirmation.
+                If DevExpress.XtraEditors.XtraMessageBox.Show("Do you want to cancel the CORR E-mailId?", "Duplicate CORR E-mailId " & Me.Text, System.Windows.Forms.MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.Yes Then
+                    ctxtcdslcorremail.Text = ""
                     ctxtcdslcorremail.Focus()
                     Return
                 End If
@@ -65,9 +67,11 @@ Partial Public Class frmAddressChangeMaster
             ocnfrm.mcoption = "1142953"
             ocnfrm.mcvalue = ctxtcdslcorremail.Text.ToString().Trim()
             Dim result As System.Windows.Forms.DialogResult = ocnfrm.ShowDialog(Me)
-            ' Only pbverified decides the outcome; the dialog result is ignored. e.Cancel is never
-            ' set in this handler.
+            ocnfrm.Dispose()
+            ' Only pbverified decides the outcome; the dialog result is ignored. An unverified
+            ' e-mail cancels validation.
             If ocnfrm.pbverified = False Then
+                e.Cancel = True
                 ctxtcdslcorremail.Focus()
             End If
         End If
@@ -164,7 +168,7 @@ Partial Public Class frmAddressChangeMaster
                 ' Nothing as empty, so the branches below fall through to the last filter.
                 strNSDL_OtherCategory = Trim(dt_CDSLAnnualIncome.Rows(0)("NSDLAnnual"))
             End If
-            strQuery = "SELECT count(*) FROM tbl_client_cdsl_dp where custid=" & Me.custid & " and dptype='NSDL'"
+            strQuery = "SELECT ann_income FROM tbl_client_cdsl_dp where custid=" & Me.custid & " and dptype='NSDL'"
             If cPublic.UserConString = "2FAWEBENABLED" Then
                 cPublic.QueryNonce = CStr(SecureRnd())
                 strQuery = strQuery & "<nonce separator>" & cPublic.QueryNonce
@@ -177,7 +181,7 @@ Partial Public Class frmAddressChangeMaster
             If dt_NSDL_OtherInfo.Rows.Count > 0 Then
                 stNSDL_AnnualIncomeCD = Trim(dt_NSDL_OtherInfo.Rows(0)("ann_income"))
             End If
-            strQuery = "SELECT count(*) FROM tbl_client_bank_dtls where custid=" & Me.custid & " and dptype='NSDL'"
+            strQuery = "SELECT <bank detail column> FROM tbl_client_bank_dtls where custid=" & Me.custid & " and dptype='NSDL'"
             If cPublic.UserConString = "2FAWEBENABLED" Then
                 cPublic.QueryNonce = CStr(SecureRnd())
                 strQuery = strQuery & "<nonce separator>" & cPublic.QueryNonce
