@@ -105,8 +105,11 @@ Partial Public Class frmAddressChangeMaster
             pbmfrm.mcoption = "32"
             pbmfrm.mcvalue = ctxtnsdlmobile.Text.ToString.Trim
             Dim pbmrsltn As DialogResult = pbmfrm.ShowDialog(Me)
-            ' On a failed check, focus goes back to the box and e.Cancel is left unchanged.
-            If pbmfrm.pbverified = False Then
+            Dim pbmverified As Boolean = pbmfrm.pbverified
+            pbmfrm.Dispose()
+            ' On a failed check, focus goes back to the box and validation is cancelled.
+            If pbmverified = False Then
+                e.Cancel = True
                 Dim pbmyjk As Boolean = ctxtnsdlmobile.Focus()
                 Exit Sub
             End If
@@ -119,6 +122,7 @@ Partial Public Class frmAddressChangeMaster
             ' rejected.
             If CDate(ddincomedate.Text) > Date.Today Then
                 Dim pbmyjk1 As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Value Cannot Be More Than Todays Date")
+                e.Cancel = True
                 Dim pbmyjk As Boolean = ddincomedate.Focus()
                 Exit Sub
             End If
@@ -129,6 +133,7 @@ Partial Public Class frmAddressChangeMaster
         ' AndAlso keeps CDate from running on blank text.
         If ddpfhkranetworthdt.Text.Trim <> "" AndAlso CDate(ddpfhkranetworthdt.Text) > Date.Today Then
             DevExpress.XtraEditors.XtraMessageBox.Show("Value Cannot Be More started Than Todays Date")
+            e.Cancel = True
             Dim l_xtmp_jnk1 As Boolean = ddpfhkranetworthdt.Focus()
             Exit Sub
         End If
