@@ -142,6 +142,10 @@ Partial Public Class frmAddressChangeMaster
             ProcEnableTabs()
         Catch ex As Exception
             ErrorNotify(ex, Me)
+        Finally
+            If BrowseForm IsNot Nothing Then
+                BrowseForm.Dispose()
+            End If
         End Try
     End Sub
 
