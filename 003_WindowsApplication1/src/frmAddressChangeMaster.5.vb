@@ -15,7 +15,7 @@ Partial Public Class frmAddressChangeMaster
     Private Sub cmdClientSearch_Click() Handles cmdClientSearch.Click
         Try
             Dim mstr1 As String = ""
-            Dim frmCSearch As New frmCommonSearch()
+            Using frmCSearch As New frmCommonSearch()
             pcStrQuery = Terminology.Clients
             Dim rsState As DialogResult = frmCSearch.ShowDialog()
             ' Fields are read by position up to index 12, so the returned string needs at least 13
@@ -42,6 +42,7 @@ Partial Public Class frmAddressChangeMaster
                 SetControlState()
                 LoadAddressChangeRequests()
             End If
+            End Using
 
         Catch ex As Exception
             ErrorHandler(ex, Me)
