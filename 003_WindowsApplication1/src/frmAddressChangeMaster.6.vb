@@ -29,6 +29,7 @@ Partial Public Class frmAddressChangeMaster
     ''' the end.
     ''' </summary>
     Private Sub frmAddressChangeMaster_SaveClick() Handles Me.SaveClick
+        Dim bWait As Boolean = False
         Try
             If ddincomedate.Text.Trim <> "" Then
                 ' The text is converted to a date for this comparison. Text that cannot be
@@ -80,7 +81,7 @@ Partial Public Class frmAddressChangeMaster
             End If
 
             If P_SBUTYPE = 2 Or P_SBUTYPE = 3 Or P_SBUTYPE = 6 Or P_SBUTYPE = 7 Then
-                If leCDSLAnnualIncome.EditValue.Trim = "" Then
+                If Convert.ToString(leCDSLAnnualIncome.EditValue).Trim = "" Then
                     Dim str As DialogResult
                     str = XtraMessageBox.Show("PLease Enter/Select the Annual Income...", "BRIMELIN Client Master - " & Text, MessageBoxButtons.OK)
                     Exit Sub
@@ -94,7 +95,7 @@ Partial Public Class frmAddressChangeMaster
                 ' The correspondence e-mail is required only when the confirmation box is ticked.
                 If ctxtGencorreemail.Text.ToString.Trim = "" And chkldeconfirmation.Checked = True Then
                     XtraMessageBox.Show("Enter Correspondence Email ID", "BRIMELIN Client Master")
-                    ctxtGenpermline1.Focus()
+                    ctxtGencorreemail.Focus()
                     Exit Sub
                 End If
 
@@ -223,7 +224,7 @@ Partial Public Class frmAddressChangeMaster
 
                 ' When mobile sharing within the family is marked "Y" or "Yes", one matching row
                 ' is accepted. Two or more rows are treated as a duplicate.
-                If ctxtGenMobileNo.Text.Trim <> "" And (leldmobilefamily.EditValue.Trim = "Y" Or leldmobilefamily.EditValue.Trim = "Yes") Then
+                If ctxtGenMobileNo.Text.Trim <> "" And (Convert.ToString(leldmobilefamily.EditValue).Trim = "Y" Or Convert.ToString(leldmobilefamily.EditValue).Trim = "Yes") Then
 
                     SSQL = objDBT.getDuplicateEmailMobile(P_FormID, 1, "Mobile", ctxtGenMobileNo.Text.ToString.Trim, Clientcode, ctxtclientcode.Text.Trim, Me.RTAFormId, leldmobilefamily.EditValue.Trim, GV_Parameters.CompCode)
                     Dim dt2 As DataTable = GetDataTable(SSQL, GV_Parameters.CompCode)
@@ -236,10 +237,9 @@ Partial Public Class frmAddressChangeMaster
                         frm.grConClient.DataSource = dt2
                         frm.StartPosition = FormStartPosition.CenterParent
                         Dim dr As DialogResult = frm.ShowDialog(Me)
+                        frm.Dispose()
                         If XtraMessageBox.Show("Do u want to still Modify???", "Changed Info - " & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                             leldmobilefamily.Focus()
-                            Return
-                        Else
                             Return
                         End If
                     End If
@@ -247,7 +247,7 @@ Partial Public Class frmAddressChangeMaster
 
                 ' With family e-mail sharing, answering Yes after the duplicate list lets the save
                 ' continue.
-                If ctxtGencorreemail.Text.Trim <> "" And (leldEmailFamily.EditValue.Trim = "Y" Or leldEmailFamily.EditValue.Trim = "Yes") Then
+                If ctxtGencorreemail.Text.Trim <> "" And (Convert.ToString(leldEmailFamily.EditValue).Trim = "Y" Or Convert.ToString(leldEmailFamily.EditValue).Trim = "Yes") Then
                     SSQL = objDBT.getDuplicateEmailMobile(P_FormID, 1, "Email", ctxtGencorreemail.Text.ToString.Trim, Clientcode, ctxtclientcode.Text.Trim, Me.RTAFormId, leldEmailFamily.EditValue.Trim, GV_Parameters.CompCode)
                     Dim dt3 As DataTable = GetDataTable(SSQL, GV_Parameters.CompCode)
                     If dt3.Rows.Count >= 2 Then
@@ -259,6 +259,7 @@ Partial Public Class frmAddressChangeMaster
                         frm.grConClient.DataSource = dt3
                         frm.StartPosition = FormStartPosition.CenterParent
                         Dim dr As DialogResult = frm.ShowDialog(Me)
+                        frm.Dispose()
                         If XtraMessageBox.Show("Do u want to still Modify???", "Changed Info - " & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                             leldEmailFamily.Focus()
                             Return
@@ -268,7 +269,7 @@ Partial Public Class frmAddressChangeMaster
             End If
 
 
-            If P_SBUTYPE = 1 Or P_SBUTYPE = 3 Or P_SBUTYPE = 6 Or P_SBUTYPE = 7 Then
+            If P_SBUTYPE = 2 Or P_SBUTYPE = 3 Or P_SBUTYPE = 6 Or P_SBUTYPE = 7 Then
 
                 If chkcdslContactDetails.Checked = True Then
                     ' An ISD code is required as soon as any of the telephone, mobile 2 or mobile
@@ -295,10 +296,12 @@ Partial Public Class frmAddressChangeMaster
 
             If SRT = Windows.Forms.DialogResult.Yes Then
                 WaitForm.Instance("Please Wait", Me) = True
+                bWait = True
 
                 ' The current account is saved first, under its own form id and type. Linked
                 ' accounts are saved only after it succeeds.
                 If (savecode(RTAFormId, P_SBUTYPE)) = False Then
+                    WaitForm.Instance("Done", Nothing) = False
                     Exit Sub
                 End If
                 Dim pan As String = String.Empty
@@ -322,6 +325,7 @@ Partial Public Class frmAddressChangeMaster
                                 ' The first failed save stops the remaining entries. Accounts
                                 ' saved before it stay saved.
                                 If savecode(pwFormId, pwSBUType) = False Then
+                                    WaitForm.Instance("Done", Nothing) = False
                                     Exit Sub
                                 End If
                             End If
@@ -330,6 +334,7 @@ Partial Public Class frmAddressChangeMaster
                 End If
 
                 WaitForm.Instance("Done", Nothing) = False
+                bWait = False
                 Dim dr As DialogResult = XtraMessageBox.Show("Save Successfully", Text)
 
                 Call refreshctrl()
@@ -349,6 +354,7 @@ Partial Public Class frmAddressChangeMaster
 
 
         Catch ex As Exception
+            If bWait Then WaitForm.Instance("Done", Nothing) = False
             ErrorMsg(ex, Me)
         End Try
 
