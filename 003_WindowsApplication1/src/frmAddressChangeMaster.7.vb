@@ -182,10 +182,9 @@ Partial Public Class frmAddressChangeMaster
                     .Add("p_lord=N")
                 End If
 
-                ' If no income is selected, EditValue is Nothing and ToString throws; the Catch
-                ' then returns False without showing a message. The same holds for the CAS mode
-                ' and NSDL and CDSL income lookups.
-                .Add("p_ldannualincome=" & lefhkraAnnualIncome.EditValue.ToString.Trim)
+                ' If no income is selected, EditValue is Nothing and an empty value is sent. The
+                ' same holds for the CAS mode and NSDL and CDSL income lookups.
+                .Add("p_ldannualincome=" & Convert.ToString(lefhkraAnnualIncome.EditValue).Trim)
                 If chkldeconfirmation.Checked Then
                     .Add("p_confirmation=Y")
                 Else
@@ -223,7 +222,7 @@ Partial Public Class frmAddressChangeMaster
                 .Add("p_nsdlstate=" & lensdlstate.Text.ToString.Trim)
                 .Add("p_nsdlforeignstate=" & lensdlforeignstate.Text.ToString.Trim)
 
-                .Add("p_cdslfamilyflag=" & lecdslEmailFamily.Text.ToString.Trim)
+                .Add("p_cdslemailfam=" & lecdslEmailFamily.Text.ToString.Trim)
                 .Add("p_cdslmobilefam=" & lecdslmobilefamily.Text.ToString.Trim)
                 If chkcdslFamilyFlag.Checked Then
                     .Add("p_cdslfamilyflag=Y")
@@ -244,9 +243,8 @@ Partial Public Class frmAddressChangeMaster
                 Else
                     .Add("p_smartregind=N")
                 End If
-                ' IIf evaluates both branches, so EditValue.ToString runs even when the value is
-                ' blank. An empty CAS mode is sent as "X".
-                .Add("P_CasMode=" & IIf(leCasMode.EditValue.ToString.Trim = "", "X", leCasMode.EditValue.ToString))
+                ' An empty CAS mode is sent as "X".
+                .Add("P_CasMode=" & If(Convert.ToString(leCasMode.EditValue).Trim = "", "X", Convert.ToString(leCasMode.EditValue)))
                 ' No selection, or the "X" entry, is sent as 0; any other value is sent as its own
                 ' text.
                 .Add("P_AnnualReport=" & IIf(
@@ -258,8 +256,8 @@ Partial Public Class frmAddressChangeMaster
                 .Add("p_incomedate=" & ddincomedate.DateTime.ToString("dd-MMM-yyyy"))
 
                 .Add("p_networth=" & ctxtnetworth.Text.ToString.Trim)
-                .Add("p_NSDLAnnualIncome=" & leNSDLAnnualIncome.EditValue.ToString)
-                .Add("p_CDSLAnnualIncome=" & leCDSLAnnualIncome.EditValue.ToString)
+                .Add("p_NSDLAnnualIncome=" & Convert.ToString(leNSDLAnnualIncome.EditValue))
+                .Add("p_CDSLAnnualIncome=" & Convert.ToString(leCDSLAnnualIncome.EditValue))
                 ' EditValue is joined with & rather than ToString, so a lookup with no selection
                 ' is sent as an empty value instead of throwing.
                 .Add("p_FatherSpouseFlag=" & leFatherSpouseFlag.EditValue)
