@@ -119,7 +119,7 @@ Partial Public Class frmAddressChangeMaster
                 Case Keys.F10
                     ' Hands the current mode to the search form before it opens.
                     clspk.rewardTestSearchOption = mcobjectmode
-                    Dim mccompactsearchbox As New frmQuickSearch
+                    Using mccompactsearchbox As New frmQuickSearch
                     mccompactsearchbox.SendToBack()
                     mccompactsearchbox.mcloption = "A"
                     mccompactsearchbox.MdiParent = Nothing
@@ -142,6 +142,7 @@ Partial Public Class frmAddressChangeMaster
                         Call DetailsDisplay()
                         cmdTransmit.Enabled = False
                     End If
+                    End Using
                 Case Keys.F1
                     Help.ShowHelp(Me, System.Windows.Forms.Application.StartupPath & "\Communicator.chm", HelpNavigator.TopicId, "1078")
             End Select
