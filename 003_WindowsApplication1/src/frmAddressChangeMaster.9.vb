@@ -192,14 +192,15 @@ Partial Public Class frmAddressChangeMaster
 
                     ElseIf Data_Base_Master_Status = 2 Then             'ONLY DEMAT ID IS PRESENT IN REPOSITORY 
                         clearLdDetails()
+                        If CDS IsNot Nothing Then cleardatacontrols()
                         cleardatacontrolsnsdl()
                         fillDemataddress(ClientID)
 
                     ElseIf Data_Base_Master_Status = 3 Then             'LEGER AND DEMAT ID IS PRESENT IN REPOSITORY 
                         cleardatacontrolsnsdl()
+                        If CDS IsNot Nothing Then cleardatacontrols()
                         fillLDDetails(ClientID)
                         fillDemataddress(ClientID)
-                        cleardatacontrolsnsdl()
 
                     ElseIf Data_Base_Master_Status = 4 Then 'ONLY CDSL DEMAT ID IS PRESENT IN REPOSITORY 
                         ' Both the ledger section and the CDSL fields are cleared before the CDSL
@@ -209,9 +210,10 @@ Partial Public Class frmAddressChangeMaster
                         fillCDSLddress(ClientID)
 
                     ElseIf Data_Base_Master_Status = 5 Then 'LD AND CDSL DEMAT ID IS PRESENT IN REPOSITORY 
-                        ' Only the CDSL section is cleared before refilling. The NSDL fields are
-                        ' not reset in this branch.
+                        ' The CDSL section is cleared before refilling. The NSDL fields are
+                        ' also reset, since no NSDL record exists in this branch.
                         cleardatacontrols()
+                        cleardatacontrolsnsdl()
                         fillLDDetails(ClientID)
                         fillCDSLddress(ClientID)
 
