@@ -145,6 +145,8 @@ Partial Public Class frmAuditBrokerage
                                 lstrSqlQuery &= " left outer join aria.dbo.aria_mh_mankuMicrofinance mi on mi.ccn=ret.transactionid "
                                 lstrSqlQuery &= "LEFT OUTER JOIN  Ria_Commission_Comparison_Bak comp with (nolock)  on comp.Ref_no = ret.id  "
                                 lstrSqlQuery &= " Where  coalesce(comp.Ref_no,0) <>0 "
+                                lstrSqlQuery = lstrSqlQuery & " and RefDate between'" & Me.dtxtDatefrom.DateTime.Date & "'"
+                                lstrSqlQuery = lstrSqlQuery & " and '" & Me.dtxtDateTo.DateTime.Date & "'"
                             End If
                             ' The operator filter is added only when IgnoreBoth is unchecked and
                             ' Operator is checked, the same states that ran the validation at the
@@ -165,7 +167,7 @@ Partial Public Class frmAuditBrokerage
                                 lstrSqlQuery &= "CreditAmount1- coalesce(InstantRemitFee + ExchangeFee + OutofPocketFee - InstantRemitFeetax - ExchangeFeeTax - OutofPocketFeeTax, "
                                 lstrSqlQuery &= "(Creditamount)-(NetAmountPaidOut + commcreditamount + fixedamount + Instantremitfee + exchangefee + outofpocketfee - instantremitfeetax - exchangefeetax - outofpocketfeetax + coalesce(ar.extracomm,0) + coalesce(coop.cooperativeshare,0) + coalesce(mf.mankumutualfund,0) + coalesce(mi.mankumicrofinance,0) )) as CreditAmount1,"
                                 lstrSqlQuery &= "NetAmountPaidOut,ret.InstantRemitFee as InstantRemitFee,OutofPocketFee,exchangefee,InstantRemitFeeTax,OutofPocketFeeTax,ExchangeFeeTax,"
-                                lstrSqlQuery &= "Coalesce(OtherIncentive,0)As Etc,OriginatingCountry,CCN,transactionid"
+                                lstrSqlQuery &= "Coalesce(OtherIncentive,0)As Etc,OriginatingCountry,ret.transactionid As CCN,transactionid"
                                 lstrSqlQuery &= " From Ria_Raw_Transactions_DL Ret with (nolock)"
                                 lstrSqlQuery &= " left outer join aria.dbo.aria_em_extracommission ar on ar.ccn=ret.transactionid"
                                 lstrSqlQuery &= " left outer join aria.dbo.lia_ym_cooperativeshare coop on coop.ccn=ret.transactionid "
@@ -192,7 +194,7 @@ Partial Public Class frmAuditBrokerage
                                 lstrSqlQuery &= "CreditAmount1- coalesce(InstantRemitFee + ExchangeFee + OutofPocketFee - InstantRemitFeetax - ExchangeFeeTax - OutofPocketFeeTax, "
                                 lstrSqlQuery &= "(Creditamount)-(NetAmountPaidOut + commcreditamount + fixedamount + Instantremitfee + exchangefee + outofpocketfee - instantremitfeetax - exchangefeetax - outofpocketfeetax)) as CreditAmount1,"
                                 lstrSqlQuery &= "NetAmountPaidOut,ret.InstantRemitFee as InstantRemitFee,OutofPocketFee,exchangefee,InstantRemitFeeTax,OutofPocketFeeTax,ExchangeFeeTax,"
-                                lstrSqlQuery &= "Coalesce(OtherIncentive,0)As Etc,OriginatingCountry,CCN,transactionid"
+                                lstrSqlQuery &= "Coalesce(OtherIncentive,0)As Etc,OriginatingCountry,ret.transactionid As CCN,transactionid"
                                 lstrSqlQuery &= " From Ria_Raw_Transactions_DL Ret with (nolock)"
                                 lstrSqlQuery &= " left outer join aria.dbo.aria_em_extracommission ar on ar.ccn=ret.transactionid"
                                 lstrSqlQuery &= " left outer join aria.dbo.lia_ym_cooperativeshare coop on coop.ccn=ret.transactionid "
