@@ -199,7 +199,7 @@ Partial Public Class frmAuditBrokerage
                 ' 16777216 = 0.5.
                 glLDRandomMsg = CStr(CSng((BitConverter.ToUInt32(keyBytes, 0) >> 8) / 16777216.0))
 
-                sql &= " And AES_KEY='" & glLDRandomMsg
+                sql &= " And AES_KEY='" & glLDRandomMsg & "'"
 
                 ' The random key is masked with "****" before logging, so the log holds the query
                 ' but not the key.
