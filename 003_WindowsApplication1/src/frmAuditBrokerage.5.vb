@@ -561,13 +561,13 @@ Partial Public Class frmAuditBrokerage
 
                             End If
 
-                            ' Compares clmnAuditAC with clmnAuditACNme; the guard is
+                            ' Compares clmnAccName with clmnAuditACNme; the guard is
                             ' clmnAuditACNme. Both cells turn red whenever their display texts
                             ' differ and clmnAuditACNme is not blank.
-                            If e.Column.FieldName = clmnAuditAC.FieldName Or e.Column.FieldName = clmnAuditACNme.FieldName Then
+                            If e.Column.FieldName = clmnAccName.FieldName Or e.Column.FieldName = clmnAuditACNme.FieldName Then
                                 Dim strShtAccNo As String = String.Empty
                                 Dim strAudctAc As String = String.Empty
-                                strShtAccNo = grvwAuditBankDetails.GetRowCellDisplayText(e.RowHandle, grvwAuditBankDetails.Columns(clmnAuditAC.FieldName))
+                                strShtAccNo = grvwAuditBankDetails.GetRowCellDisplayText(e.RowHandle, grvwAuditBankDetails.Columns(clmnAccName.FieldName))
                                 strAudctAc = grvwAuditBankDetails.GetRowCellDisplayText(e.RowHandle, grvwAuditBankDetails.Columns(clmnAuditACNme.FieldName))
 
                                 If strAudctAc.Trim <> Nothing Then
