@@ -59,7 +59,7 @@ Partial Public Class frmAuditBrokerage
                     grvwAuditBankDetails.Columns(nCounter).Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left
                     Dim nCount As Integer
 
-                    For nCount = 0 To grvwAuditBankDetails.VisibleColumns.Count - 1
+                    For nCount = 0 To grvwAuditBankDetails.Columns.Count - 1
                         ' The column whose caption matches the checked item's text is moved to
                         ' visible position nCounter, so pinned columns follow the list order.
                         If grvwAuditBankDetails.Columns(nCount).Caption.Trim = chkCboFreezeColumn.Properties.Items(nCounter).ToString.Trim Then
@@ -243,32 +243,33 @@ Partial Public Class frmAuditBrokerage
     End Sub
 
     Private Sub cmdColour_Click(sender As Object, e As EventArgs) Handles cmdColour.Click
-        Dim frmGridOption As New FrmExpression
-        ' The dialog opens modally with this form as owner, 50 by 100 pixels from this form's
-        ' corner, and is given this form's grid view.
-        frmGridOption.Location = New System.Drawing.Point(Me.Location.X + 50, Me.Location.Y + 100)
-        frmGridOption.ExpressionGridView = grvwAuditBankDetails
-        Dim nResult As DialogResult = frmGridOption.ShowDialog(Me)
+        Using frmGridOption As New FrmExpression
+            ' The dialog opens modally with this form as owner, 50 by 100 pixels from this form's
+            ' corner, and is given this form's grid view.
+            frmGridOption.Location = New System.Drawing.Point(Me.Location.X + 50, Me.Location.Y + 100)
+            frmGridOption.ExpressionGridView = grvwAuditBankDetails
+            Dim nResult As DialogResult = frmGridOption.ShowDialog(Me)
+        End Using
 
     End Sub
 
     Private Sub cmdGrid_Click(sender As Object, e As EventArgs) Handles cmdGrid.Click
-        Dim frmGridOption As New FrmGridOptions
-        frmGridOption.Location = New System.Drawing.Point(Me.Location.X + 50, Me.Location.Y + 100)
-        frmGridOption.grvOption = grvwAuditBankDetails
-        Dim nResult As DialogResult = frmGridOption.ShowDialog(Me)
+        Using frmGridOption As New FrmGridOptions
+            frmGridOption.Location = New System.Drawing.Point(Me.Location.X + 50, Me.Location.Y + 100)
+            frmGridOption.grvOption = grvwAuditBankDetails
+            Dim nResult As DialogResult = frmGridOption.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub OnKeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         Try
-            ' A plain Escape asks for confirmation before exiting.
+            ' Escape, with or without Ctrl, asks for confirmation before exiting.
             If e.KeyCode = Keys.Escape Then
                 If XtraMessageBox.Show("Do you want to Cancel this Screen", gc_Caption & Me.Text, MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.Yes Then
 
                     cmdExit_Click()
                 End If
-            End If
-            If e.Control = True Then
+            ElseIf e.Control = True Then
                 If e.KeyValue = Keys.Escape Then
                     Me.Close()
                 ElseIf e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32 Then
