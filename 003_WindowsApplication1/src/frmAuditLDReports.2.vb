@@ -149,9 +149,9 @@ Partial Class frmAuditLDReports
             Dim Compare As Boolean
 
             If pcRptAudittrail.Equals(modReports.ReportType.cRptAuditTrl) Then
-                Compare = setrowindicator(e.RowHandle, "Ld", "")
+                Compare = setrowindicator(grvwAuditBankDetails.GetDataSourceRowIndex(e.RowHandle), "Ld", "")
             Else
-                Compare = setrowindicator(e.RowHandle)
+                Compare = setrowindicator(grvwAuditBankDetails.GetDataSourceRowIndex(e.RowHandle))
             End If
 
             If Compare Then
@@ -183,8 +183,8 @@ Partial Class frmAuditLDReports
         End If
     End Sub
     ''' <summary>
-    ''' rownum is used directly as an index into maintabledtnew.Rows, so grid row handles must
-    ''' follow the table's row order.
+    ''' rownum is used directly as an index into maintabledtnew.Rows, so callers pass the data
+    ''' source row index rather than a grid row handle.
     ''' </summary>
     Public Function setrowindicator(ByVal rownum As Integer, Optional ByVal pcField1Replace As String = "Ld", Optional ByVal pcField2Replace As String = "Ccm") As Boolean
 
