@@ -181,20 +181,22 @@ Partial Public Class frmAuditLDReports
                 arr.Add(GBL_COLUMN_ANA_COL_WIDTH & GBL_EQUALS & GBL_PARAMETER_SEPARATOR & grvwAuditBankDetails.Columns(sColumnName).Width)
 
                 ' The row is matched on the ANA_COL_HEADER value of the first row returned by the
-                ' lookup above, so that lookup must have returned a row.
-                arr.Add(GBL_SQL_WHERE_CLAUSE & GBL_COLUMN_ANA_COL_HEADER & GBL_EQUALS & GBL_PARAMETER_SEPARATOR & oDt.Rows(0)(GBL_COLUMN_ANA_COL_HEADER))
+                ' lookup above; when the lookup returned no row there is no row to update.
+                If oDt.Rows.Count > 0 Then
+                    arr.Add(GBL_SQL_WHERE_CLAUSE & GBL_COLUMN_ANA_COL_HEADER & GBL_EQUALS & GBL_PARAMETER_SEPARATOR & oDt.Rows(0)(GBL_COLUMN_ANA_COL_HEADER))
 
 
-                Dim sSQLReturn As String
-                sSQLReturn = SQLHelper.UpdateData(GBL_TABLE_ACC_NEW_SCREEN_COLUMNS, arr, gsCompanyCode, gSQLServerName, gSQLDatabaseNames(0), 1)
+                    Dim sSQLReturn As String
+                    sSQLReturn = SQLHelper.UpdateData(GBL_TABLE_ACC_NEW_SCREEN_COLUMNS, arr, gsCompanyCode, gSQLServerName, gSQLDatabaseNames(0), 1)
 
-                ' The message is shown both on failure and on success, but only success goes on to
-                ' save the layout.
-                If sSQLReturn.Substring(0, 2) <> GBL_SUCCESS_CODE Then
-                    XtraMessageBox.Show(sSQLReturn.Substring(2), GBL_PLO_NO_LP_NO, MessageBoxButtons.OK)
-                    Exit Sub
-                Else
-                    Dim dlg1 = XtraMessageBox.Show(sSQLReturn.Substring(2), GBL_PLO_NO_LP_NO, MessageBoxButtons.OK)
+                    ' The message is shown both on failure and on success, but only success goes on to
+                    ' save the layout.
+                    If sSQLReturn.Substring(0, 2) <> GBL_SUCCESS_CODE Then
+                        XtraMessageBox.Show(sSQLReturn.Substring(2), GBL_PLO_NO_LP_NO, MessageBoxButtons.OK)
+                        Exit Sub
+                    Else
+                        Dim dlg1 = XtraMessageBox.Show(sSQLReturn.Substring(2), GBL_PLO_NO_LP_NO, MessageBoxButtons.OK)
+                    End If
                 End If
 
                 ' The layout file name is built from the form caption, and the same name is passed
