@@ -41,7 +41,7 @@ Partial Public Class frmAuditLDReports
 
             If (XtraMessageBox.Show("Do you want to export grid data to excel file?", "LDCustCAPSSS" & Text, MessageBoxButtons.YesNo) = DialogResult.Yes) Then
                 ' The close item stays enabled while the save dialog is open and is disabled again
-                ' after a completed export.
+                ' when the export ends.
                 WaitForm.Instance.SetItemEnabled(ApexMain.lblClose.Name, True)
 
                 With frmMenu.Cmdlg
@@ -73,6 +73,8 @@ Partial Public Class frmAuditLDReports
 
         Catch ex As Exception
             ApplicationStartup.ApplicationHandleError(ex, Me)
+        Finally
+            WaitForm.Instance.SetItemEnabled(ApexMain.lblClose.Name, False)
         End Try
     End Sub
 
@@ -202,6 +204,9 @@ Partial Public Class frmAuditLDReports
         ccblogic.FiscalYears()
         ccblogic.FileListLDVGrid()
 
+        ' Resets both dates to now, clears the grid and its columns, and re-enables the criteria.
+        ClearControlValues()
+
         ' The bank summary report fixes Show Details at index 1 and disables it.
         If reportname = AuditString.AudittitleBankSummary Then
             ccboShowDetails.SelectedIndex = 1
@@ -209,8 +214,6 @@ Partial Public Class frmAuditLDReports
             nchkReportonAll.Enabled = True
         End If
 
-        ' Resets both dates to now, clears the grid and its columns, and re-enables the criteria.
-        ClearControlValues()
         WaitForm.Instance.SetItemEnabled(ApexMain.lblClose.Name, False)
 
     End Sub
