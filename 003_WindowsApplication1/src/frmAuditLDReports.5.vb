@@ -161,9 +161,9 @@ Public Class frmAuditLDReports
             ' The audit report compares Old/New columns. Every other report type uses the default
             ' Ld/Ccm tokens.
             If Object.Equals(mRptType, LDReportType.ReportType.LdAuditReport) Then
-                setcolor = setrowindicator(e.RowHandle, "Old", "New")
+                setcolor = setrowindicator(grvwAuditBankDetails.GetDataSourceRowIndex(e.RowHandle), "Old", "New")
             Else
-                setcolor = setrowindicator(e.RowHandle)
+                setcolor = setrowindicator(grvwAuditBankDetails.GetDataSourceRowIndex(e.RowHandle))
             End If
 
             If setcolor Then
@@ -494,10 +494,11 @@ Public Class frmAuditLDReports
                     .Cmdlg.FileName = pcFileName
                     .Cmdlg.CheckFileExists = False
                     .Cmdlg.CheckPathExists = True
-                    .Cmdlg.ShowDialog()
+                    If .Cmdlg.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then .Cmdlg.FileName = ""
 
                 End With
                 If frmMenu.Cmdlg.FileName = "" Then
+                    WaitForm.Instance("Loading...") = False
                     Exit Sub
                 Else
                     lcDate = frmMenu.Cmdlg.FileName
