@@ -33,7 +33,7 @@ Partial Friend Class FrmAuditLdReports_Helper
             ' after an existing WHERE condition. For column X the result is " and
             ' to_date(X,'dd/MM/yy') >= to_date('<from date>','dd/MM/yy')". The bound is
             ' inclusive.
-            Return If(moFrm.dteDateFrom.DateTime.Equals(Date.MinValue), String.Empty, " and to_date(" & lctabColumn & ",'dd/MM/yy') >= to_date('" & moFrm.dteDateFrom.DateTime.Date & "','dd/MM/yy')")
+            Return If(moFrm.dteDateFrom.DateTime.Equals(Date.MinValue), String.Empty, " and to_date(" & lctabColumn & ",'dd/MM/yy') >= to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yy')")
         End Get
     End Property
     Private ReadOnly Property ToDateCondn(ByVal lctabColumn As String) As String
@@ -41,7 +41,7 @@ Partial Friend Class FrmAuditLdReports_Helper
             ' Works the same way as FromDateCondn but sets the inclusive upper bound from
             ' dteDateTo. An unset To date adds no condition, so the date range stays open on
             ' that side.
-            Return If(moFrm.dteDateTo.DateTime.Equals(Date.MinValue), String.Empty, " and to_date(" & lctabColumn & ",'dd/MM/yy') <= to_date('" & moFrm.dteDateTo.DateTime.Date & "','dd/MM/yy')")
+            Return If(moFrm.dteDateTo.DateTime.Equals(Date.MinValue), String.Empty, " and to_date(" & lctabColumn & ",'dd/MM/yy') <= to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yy')")
         End Get
     End Property
 
