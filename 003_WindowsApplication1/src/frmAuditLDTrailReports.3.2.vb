@@ -250,15 +250,15 @@ Partial Public Class frmAuditLDTrailReports
 
             lsw.Close()
 
-            Dim lxlApp As New Excel.Application
+            Dim lxlApp As Excel.Application
             Dim lsheet As New Excel.Worksheet
             Dim lsheetProtect As New Excel.Worksheet
             Dim lss As String
 
             lss = ""
-            ' Attaches to a running Excel instance. The New above means one is running, but
-            ' GetObject may return another instance that was already open.
-            lxlApp = GetObject(, "Excel.Application")
+            ' Starts a separate Excel instance, so an instance the user already has open is not
+            ' used.
+            lxlApp = New Excel.Application
             lxlApp.Workbooks.OpenText(gcLocalOutPutFolder & "\" & lcOutputArchiveFile & ".csv", Type.Missing, Type.Missing, Type.Missing, Excel.XlTextQualifier.xlTextQualifierDoubleQuote, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing)
             ' Only the rows matter because of EntireRow. Two rows are inserted above the CSV's
             ' leading blank line and header, which puts the header on row 4 and the first data row
@@ -316,8 +316,8 @@ Partial Public Class frmAuditLDTrailReports
             ' 1 being that module.
             lxlApp.ActiveWorkbook.VBProject.VBComponents.Item(1).CodeModule.AddFromString(GetExcelCode)
 
-            If System.IO.File.Exists(gcOutputfolder & "\" & lcOutputArchiveFile & ".Xls") Then
-                System.IO.File.Delete(gcLocalOutPutFolder & lcOutputArchiveFile & ".Xls")
+            If System.IO.File.Exists(gcLocalOutPutFolder & "\" & lcOutputArchiveFile & ".Xls") Then
+                System.IO.File.Delete(gcLocalOutPutFolder & "\" & lcOutputArchiveFile & ".Xls")
             End If
 
             lxlApp.ActiveWorkbook.SaveAs(gcLocalOutPutFolder & "\" & lcOutputArchiveFile & ".Xls", Excel.XlFileFormat.xlWorkbookNormal, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Excel.XlSaveAsAccessMode.xlNoChange, Type.Missing, Type.Missing, Type.Missing, Type.Missing, Type.Missing)
