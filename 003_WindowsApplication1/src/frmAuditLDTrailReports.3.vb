@@ -25,7 +25,7 @@ Partial Public Class frmAuditLDTrailReports
         Try
             D3ReportKey.CheckReportPath()
             Dim dtm As DateTime = Now
-            FileNo = dtm.ToString("yyyyMMddhhmmss")
+            FileNo = dtm.ToString("yyyyMMddHHmmss")
             ' Create a new StreamWriter
             Dim Writer As New System.IO.StreamWriter(D3ReportKey.ReportPath & "\" & FileNo & ".xls", False, System.Text.Encoding.Default)
             Dim ColNo As Integer = 0
@@ -75,9 +75,7 @@ Partial Public Class frmAuditLDTrailReports
 
             Dim xlWBook = ""
 
-            ' GetObject with an empty path returns a running Excel instance, and the text file is
-            ' opened in that instance.
-            xlTemplate = CType(GetObject(, "Excel.Application"), Excel.Application)
+            ' The text file is opened in the Excel instance created above.
 
             ' The ".xls" file holds tab-separated text, so it is opened with OpenText.
             xlTemplate.Workbooks.OpenText(D3ReportKey.ReportPath + "\" & FileNo & ".xls")
@@ -100,7 +98,7 @@ Partial Public Class frmAuditLDTrailReports
 
 
             xlTemplate.Cells(1, 1).Font.FontStyle = "Bold"
-            xlTemplate.Cells(1, 1).Font.Bold = 12
+            xlTemplate.Cells(1, 1).Font.Size = 12
             xlTemplate.Cells(1, 1).Font.Bold = True
 
             xlTemplate.Range(xlTemplate.Cells(2, 1), xlTemplate.Cells(2, ColNo)).Merge(True)
@@ -115,7 +113,7 @@ Partial Public Class frmAuditLDTrailReports
             xlTemplate.Cells(2, 1) = strReportType & " from " & dtxtDatefrom.Text.Trim & " to " & dtxtDateTo.Text.Trim
 
             xlTemplate.Cells(2, 1).Font.FontStyle = "Bold"
-            xlTemplate.Cells(2, 1).Font.Bold = 12
+            xlTemplate.Cells(2, 1).Font.Size = 12
             xlTemplate.Cells(2, 1).Font.Bold = True
             'End 
 
@@ -144,11 +142,11 @@ Partial Public Class frmAuditLDTrailReports
             xlTemplate.ActiveWorkbook.VBProject.VBComponents.Item(1).CodeModule.AddFromString(GetExcelCode())
 
 
-            If IO.File.Exists(D3ReportKey.CurrentTempPath + "\" & FileNo + ".xlsm") Then
-                IO.File.Delete(D3ReportKey.ReportPath & FileNo + ".xlsm")
+            If IO.File.Exists(D3ReportKey.ReportPath + "\" & FileNo + ".xlsm") Then
+                IO.File.Delete(D3ReportKey.ReportPath & "\" & FileNo + ".xlsm")
             End If
 
-            xlTemplate.ActiveWorkbook.SaveAs(D3ReportKey.ReportPath & "\" & FileNo & ".xlsm", Excel.XlFileFormat.xlWorkbookNormal)
+            xlTemplate.ActiveWorkbook.SaveAs(D3ReportKey.ReportPath & "\" & FileNo & ".xlsm", Excel.XlFileFormat.xlOpenXMLWorkbookMacroEnabled)
             xlTemplate.ActiveWorkbook.Close()
 
             xlTemplate.Workbooks.Open(D3ReportKey.ReportPath + "\" & FileNo & ".xlsm")
@@ -188,13 +186,13 @@ Partial Public Class frmAuditLDTrailReports
 
         Try
             Dim VBACode As String = ""
-            VBACode = VBACode + "Private Sub Worksheet_SelectionChange(ByVal Target As Range)"
-            VBACode = VBACode + "If Target.Row > 4 And Target.Row <=" & dtData.Rows.Count + 5 & " Then"
-            VBACode = VBACode + "Range(Cells(Target.Row, 1), Cells(Target.Row, " & dtData.Columns.Count & ")).Interior.ColorIndex = 35"
-            VBACode = VBACode + "Range(Cells(Target.Row, 1), Cells(Target.Row, " & dtData.Columns.Count & ")).Interior.Pattern = xlSolid"
-            VBACode = VBACode + "Range(Cells(Target.Row, 1), Cells(Target.Row, " & dtData.Columns.Count & ")).Interior.TintAndShade = 0"
-            VBACode = VBACode + "End If"
-            VBACode = VBACode + "End Sub"
+            VBACode = VBACode + "Private Sub Worksheet_SelectionChange(ByVal Target As Range)" & vbCrLf
+            VBACode = VBACode + "If Target.Row > 4 And Target.Row <=" & dtData.Rows.Count + 5 & " Then" & vbCrLf
+            VBACode = VBACode + "Range(Cells(Target.Row, 1), Cells(Target.Row, " & dtData.Columns.Count & ")).Interior.ColorIndex = 35" & vbCrLf
+            VBACode = VBACode + "Range(Cells(Target.Row, 1), Cells(Target.Row, " & dtData.Columns.Count & ")).Interior.Pattern = xlSolid" & vbCrLf
+            VBACode = VBACode + "Range(Cells(Target.Row, 1), Cells(Target.Row, " & dtData.Columns.Count & ")).Interior.TintAndShade = 0" & vbCrLf
+            VBACode = VBACode + "End If" & vbCrLf
+            VBACode = VBACode + "End Sub" & vbCrLf
             Return VBACode
         Catch ex As Exception
             ex.ToCatch(Me)

@@ -29,6 +29,7 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Enum XlFileFormat
         xlWorkbookNormal = -4143
+        xlOpenXMLWorkbookMacroEnabled = 52
     End Enum
 
     Public Enum XlVAlign
