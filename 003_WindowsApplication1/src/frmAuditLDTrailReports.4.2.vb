@@ -232,7 +232,7 @@ Partial Public Class frmAuditLDTrailReports
                 listarr.Add("IcColumntype¥I¥C¥" + lcFieldType)
                 listarr.Add("IcReportname¥I¥C¥" & moShortCutMenu.LayoutName)
                 listarr.Add("InColumnwidth¥I¥N¥" & grvwAuditBankDetails.Columns(lcFieldName).Width)
-                listarr.Add("InColumnsumm¥I¥N¥" & ldtable.Rows(0).Item("nColumnsumm"))
+                listarr.Add("InColumnsumm¥I¥N¥" & If(ldtable.Rows.Count > 0, ldtable.Rows(0).Item("nColumnsumm"), 0))
                 Dim lcRetStrMstr As String
                 ' The procedure's reply uses the same "99" status prefix as the query above.
                 lcRetStrMstr = CStr(LD_ExecProcedure("ZENSATRO.SP_CcmAddreportcolumn", listarr, gcUserId, gcUserPass, gcDataString(0), 1))
@@ -267,7 +267,7 @@ Partial Public Class frmAuditLDTrailReports
             ' visible position equal to its item index.
             If chkCboFreezeColumn.Properties.Items(Index).CheckState = 1 Then
                 grvwAuditBankDetails.Columns(Index).Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left
-                For FIndex = 0 To grvwAuditBankDetails.VisibleColumns.Count - 1
+                For FIndex = 0 To grvwAuditBankDetails.Columns.Count - 1
                     If grvwAuditBankDetails.Columns(FIndex).Caption.Trim = chkCboFreezeColumn.Properties.Items(Index).ToString.Trim Then
                         grvwAuditBankDetails.Columns(FIndex).VisibleIndex = Index
                     End If
@@ -288,6 +288,7 @@ Partial Public Class frmAuditLDTrailReports
         frm.Location = New Point(Me.Location.X + 50, Me.Location.Y + 100)
         frm.ExpressionGridView = grvwAuditBankDetails
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
     Private Sub cmdGrid_Click(sender As Object, e As EventArgs) Handles cmdGrid.Click
@@ -310,23 +311,23 @@ Partial Public Class frmAuditLDTrailReports
                 If (e.KeyValue = 27) Then
                     Me.Close()
                     Exit Sub
-                ElseIf (e.KeyValue = 69 Or e.KeyValue = 101) Then
+                ElseIf (e.KeyCode = Keys.E) Then
                     cmdExit.Focus()
                     Call cmdExit_Click(sender, e)
                     Exit Sub
-                ElseIf (e.KeyValue = 71 Or e.KeyValue = 103) Then
+                ElseIf (e.KeyCode = Keys.G) Then
                     cmdGrid.Focus()
                     Call cmdGrid_Click(sender, e)
                     Exit Sub
-                ElseIf (e.KeyValue = 82 Or e.KeyValue = 114) Then
+                ElseIf (e.KeyCode = Keys.R) Then
                     cmdRefresh.Focus()
                     Call cmdRefresh_Click(sender, e)
                     Exit Sub
-                ElseIf (e.KeyValue = 76 Or e.KeyValue = 108) Then
+                ElseIf (e.KeyCode = Keys.L) Then
                     cmdColour.Focus()
                     Call cmdColour_Click(sender, e)
                     Exit Sub
-                ElseIf (e.KeyValue = 67 Or e.KeyValue = 99) Then
+                ElseIf (e.KeyCode = Keys.C) Then
                     cmdExcel.Focus()
                     Call cmdExcel_Click(sender, e)
                     Exit Sub
