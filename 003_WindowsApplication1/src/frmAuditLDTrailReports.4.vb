@@ -160,7 +160,7 @@ Partial Public Class frmAuditLDTrailReports
                         grvwAuditBankDetails.Columns(lcColName).DisplayFormat.FormatType = FormatType.Numeric
                         grvwAuditBankDetails.Columns(lcColName).DisplayFormat.FormatString = gcN4CommaFormat
                     Case gcSUMMARYTYPEDATE
-                        grvwAuditBankDetails.Columns(lcColName).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
+                        grvwAuditBankDetails.Columns(lcColName).UnboundType = DevExpress.Data.UnboundColumnType.DateTime
                     Case gcSUMMARYTYPESTRING
                         grvwAuditBankDetails.Columns(lcColName).UnboundType = DevExpress.Data.UnboundColumnType.String
                 End Select
@@ -234,7 +234,7 @@ Partial Public Class frmAuditLDTrailReports
                 loArrayDetails.Add(gcVColReportsummaryType & lcSummarytType)
                 loArrayDetails.Add(gcVColReportLayoutname & moShortCutMenu.LayoutName)
                 loArrayDetails.Add(gcVColfieldwidth & grvwAuditBankDetails.Columns(lcColName).Width)
-                loArrayDetails.Add(gcVColCalcPoint & loDS.Rows(0)(gcVColexpcalcpoint))
+                loArrayDetails.Add(gcVColCalcPoint & If(loDS.Rows.Count > 0, loDS.Rows(0)(gcVColexpcalcpoint), String.Empty))
 
                 Dim lcMessage As String = clsGrid.PfnCreateInsertQuery(gcVACINSRTQUERYWITHSEQ, loArrayDetails, gcClientCode, goclsCustomerServiceCCM, gaDbOwner(0), 1)
                 If lcMessage.Substring(0, 2) <> gcFunctionSuccess Then
@@ -266,7 +266,7 @@ Partial Public Class frmAuditLDTrailReports
             If chkCboFreezeColumn.Properties.Items(ln).CheckState() = CheckState.Checked Then
                 grvwAuditBankDetails.Columns(ln).Fixed = FixedStyle.Left
                 Dim lnLoop As Integer
-                For lnLoop = 0 To grvwAuditBankDetails.VisibleColumns.Count - 1
+                For lnLoop = 0 To grvwAuditBankDetails.Columns.Count - 1
                     ' Columns are matched by caption, and a frozen column is moved to the position
                     ' of its item in the combo.
                     If grvwAuditBankDetails.Columns(lnLoop).Caption.Trim = chkCboFreezeColumn.Properties.Items(ln).ToString.Trim Then
@@ -289,6 +289,7 @@ Partial Public Class frmAuditLDTrailReports
         loExpress.Location = New Point(Me.Location.X + 50, Me.Location.Y + 100)
         loExpress.ExpressionGridView = grvwAuditBankDetails
         Dim lnDupFile As DialogResult = loExpress.ShowDialog(Me)
+        loExpress.Dispose()
 
     End Sub
 
