@@ -23,27 +23,26 @@ Partial Public Class frmAuditLDTrailReports
                 If XtraMessageBox.Show("Do you want to exit ?", "e-Compliance Management - " & Me.Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then
                     cmdExit_Click()
                 End If
-            End If
-            ' Tested separately from the Escape check above, so Ctrl+Escape first shows the exit
-            ' prompt and then closes the form regardless of the answer.
-            If e.Control = True Then
+            ' Tested only when the Escape check above did not match, so Ctrl+Escape follows the
+            ' answer to the exit prompt.
+            ElseIf e.Control = True Then
                 If e.KeyValue = 27 Then
                     Me.Close()
-                ElseIf e.KeyValue = 69 Or e.KeyValue = 101 Then 'Ctrl+E
+                ElseIf e.KeyCode = Keys.E Then 'Ctrl+E
                     ' Each shortcut focuses its button, then calls its click handler directly with
                     ' this key event's sender and arguments.
                     cmdExit.Focus()
                     cmdExit_Click(sender, e)
-                ElseIf e.KeyValue = 71 Or e.KeyValue = 103 Then 'Ctrl+G
+                ElseIf e.KeyCode = Keys.G Then 'Ctrl+G
                     cmdGrid.Focus()
                     cmdGrid_Click(sender, e)
-                ElseIf e.KeyValue = 82 Or e.KeyValue = 114 Then 'Ctrl+R
+                ElseIf e.KeyCode = Keys.R Then 'Ctrl+R
                     cmdRefresh.Focus()
                     cmdRefresh_Click(sender, e)
-                ElseIf e.KeyValue = 76 Or e.KeyValue = 108 Then 'Ctrl+L
+                ElseIf e.KeyCode = Keys.L Then 'Ctrl+L
                     cmdColour.Focus()
                     cmdColour_Click(sender, e)
-                ElseIf e.KeyValue = 67 Or e.KeyValue = 99 Then 'Ctrl+C
+                ElseIf e.KeyCode = Keys.C Then 'Ctrl+C
                     cmdExcel.Focus()
                     cmdExcel_Click(sender, e)
                 End If
