@@ -28,7 +28,7 @@ Partial Public Class frmAuditLDTrailReports
         Try
             SetCompanydetails()
             Dim rptheadname As String = ""
-            Dim rpt As New RptCyteVoAudit
+            Using rpt As New RptCyteVoAudit
             With rpt
                 .ntxtReportRepNo.Text = 495
                 .ntxtPageRepNo.Text = 495
@@ -55,6 +55,7 @@ Partial Public Class frmAuditLDTrailReports
                 .ctxtPageHeader.Text = rptheadname
                 .ShowPreviewDialog()
             End With
+            End Using
         Catch ex As Exception
             Call CatchOperations(ex, Me)
         End Try
