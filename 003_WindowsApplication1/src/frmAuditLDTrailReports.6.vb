@@ -102,13 +102,11 @@ Partial Public Class frmAuditLDTrailReports
                 End Select
 
                 If dtxtDatefrom.DateTime.Date = dtxtDateTo.DateTime.Date Then
-                    Query &= " from vw_tbl_Audit Where  AUDITSTARTDATE = '" & dtxtDatefrom.DateTime.Date & "'"
-                    Query &= " and AUDITENDDATE = '" & dtxtDatefrom.DateTime.Date & "'"
+                    Query &= " from vw_tbl_Audit Where  AUDITSTARTDATE = '" & dtxtDatefrom.DateTime.Date.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
+                    Query &= " and AUDITENDDATE = '" & dtxtDatefrom.DateTime.Date.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 Else
-                    Query &= " from vw_tbl_Audit Where  AUDITSTARTDATE >= '" & dtxtDatefrom.DateTime.Date & "'"
-                    Query &= " and AUDITENDDATE <= '" & dtxtDateTo.DateTime.Date & "'"
-                    Query &= " and AUDITSTARTDATE = '" & dtxtDatefrom.DateTime.Date & "'"
-                    Query &= " and AUDITENDDATE = '" & dtxtDateTo.DateTime.Date & "'"
+                    Query &= " from vw_tbl_Audit Where  AUDITSTARTDATE >= '" & dtxtDatefrom.DateTime.Date.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
+                    Query &= " and AUDITENDDATE <= '" & dtxtDateTo.DateTime.Date.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 End If
 
                 If nchkIgnoreBoth.CheckState = CheckState.Unchecked Then
@@ -117,7 +115,7 @@ Partial Public Class frmAuditLDTrailReports
                         Query = Query & " and AUDITOPERATORID = '" & Replace(soperatorid.Trim, "'", "''") & "' "
                     End If
                     If nchkAccount.CheckState = CheckState.Checked Then
-                        Query = Query & " and " & Replace(ctxtAccountCode.Text, "'", "''") & "' "
+                        Query = Query & " and AACCOUNTCODE = '" & Replace(ctxtAccountCode.Text, "'", "''") & "' "
                     End If
                 End If
             Else
@@ -290,7 +288,7 @@ Partial Public Class frmAuditLDTrailReports
                 End If
                 If nchkAccount.CheckState = CheckState.Checked Then
                     sAccount = ctxtAccountCode.Text
-                    Query = Query & " and " & Replace(sAccount.Trim, "'", "''") & "' "
+                    Query = Query & " and AACCOUNTCODE = '" & Replace(sAccount.Trim, "'", "''") & "' "
                 End If
             End If
 

@@ -549,6 +549,16 @@ Public Class ReportsTests
             Assert.Equal("Carry forward brokerage checked", grid.GetRowCellValue(0, "auditremarks"))
             ' Print previews the rows through RptCyteVoAudit.
             Assert.Contains(ShownRows(Sub() Run(screen, "cmdPrint_Click", screen, EventArgs.Empty)), Function(l) l.Contains("Carry forward brokerage checked"))
+            ' Two days list both audits; ticking Account keeps that account's.
+            CType(Member(screen, "dtxtDateTo"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2026, 1, 6)
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
+            Assert.Equal(2, grid.RowCount)
+            CType(Member(screen, "nchkIgnoreBoth"), DevExpress.XtraEditors.CheckEdit).Checked = False
+            CType(Member(screen, "nchkAccount"), DevExpress.XtraEditors.CheckEdit).Checked = True
+            CType(Member(screen, "ctxtAccountCode"), DevExpress.XtraEditors.TextEdit).Text = "C0002"
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
+            Assert.Equal("OPERATOR1", grid.GetRowCellValue(0, "auditoperatorid"))
+            Assert.Equal(1, grid.RowCount)
             ' A day without audits says so.
             CType(Member(screen, "dtxtDatefrom"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2026, 1, 7)
             CType(Member(screen, "dtxtDateTo"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2026, 1, 7)
