@@ -23,7 +23,7 @@ Partial Public Class frmAuditLDTrailReports
         Try
             CFOpenForm()
             Dim lstrfilterOptions As String = ""
-            Dim rptObj As New RptCyteVoAudit
+            Using rptObj As New RptCyteVoAudit
 
             With rptObj
                 .ntxtReportRepNo.Text = 495
@@ -50,6 +50,7 @@ Partial Public Class frmAuditLDTrailReports
                 .ctxtPageHeader.Text = lstrfilterOptions
                 .ShowPreviewDialog()
             End With
+            End Using
         Catch ex As Exception
             HandleException(ex, Me)
         End Try
