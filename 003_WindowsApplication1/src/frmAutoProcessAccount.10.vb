@@ -132,7 +132,7 @@ Partial Public Class frmAutoProcessAccount
             Dim v_Return As String = String.Empty
             Select Case iCoaSegment
                 Case 1
-                    If ZENSATROCommon.c1_Company = "" And ZENSATROCommon.c7_Zcfz = "" Then
+                    If ZENSATROCommon.c1_Company = "" And ZENSATROCommon.c5_Zcfz = "" Then
 
                         ' ZENSATROCommon.YearList(0) throws when the list is empty; the Catch then
                         ' returns False with the exception text as the message.
