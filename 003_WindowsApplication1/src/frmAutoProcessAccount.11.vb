@@ -141,7 +141,7 @@ Partial Public Class frmAutoProcessAccount
                     Dim CodeType As Object = MasterClient.getAutoProcessAccount(GetCodeType, 9, UserName, "", "", pRefNo, gBranchCode, "", "", "", "", gDatabaseName)
                     Dim dtUrlType As DataTable = GetAutoProcessAccount(CStr(CodeType), pOraDbConn, gDatabaseName)
 
-                    If Not dtUrlType Is Nothing And dtUrlType.Rows.Count > 0 Then
+                    If Not dtUrlType Is Nothing AndAlso dtUrlType.Rows.Count > 0 Then
                         buyercustomercode = System.Convert.ToString(dtUrlType.Rows(0)(0))
                     End If
 
@@ -182,10 +182,10 @@ Partial Public Class frmAutoProcessAccount
                     dt = GetDecodeData(strResult)
                     ' The login reply must hold a Token column. If it doesn't, the MessageName
                     ' column becomes the error, and failing that the raw reply does.
-                    If Not dt Is Nothing And dt.Rows.Count > 0 And dt.Columns.Contains("Token") Then
+                    If Not dt Is Nothing AndAlso dt.Rows.Count > 0 AndAlso dt.Columns.Contains("Token") Then
                         strMessage = System.Convert.ToString(dt.Rows(0)("Token"))
                     Else
-                        If Not dt Is Nothing And dt.Rows.Count > 0 And dt.Columns.Contains("MessageName") Then
+                        If Not dt Is Nothing AndAlso dt.Rows.Count > 0 AndAlso dt.Columns.Contains("MessageName") Then
                             Return New Tuple(Of DataTable, String)(Nothing, System.Convert.ToString(dt.Rows(0)("MessageName")))
                         Else
                             Return New Tuple(Of DataTable, String)(Nothing, strResult)
@@ -201,10 +201,11 @@ Partial Public Class frmAutoProcessAccount
                     Dim strXmlContent As String = System.IO.File.ReadAllText(gXmlFolder + "\" + file_name)
                     ' The bearer token from the first call authorises this second call. The reply
                     ' is wrapped in one enclosing <Data> element before decoding.
-                    strFileData = "<Data>" + CallUrl(endpoint2, strMessage, strXmlContent, "Get", "") + "</Data>"
-                    If strFileData.Substring(0, 2) = "E:" Then
+                    strFileData = CallUrl(endpoint2, strMessage, strXmlContent, "Get", "")
+                    If strFileData.Length >= 2 AndAlso strFileData.Substring(0, 2) = "E:" Then
                         Return New Tuple(Of DataTable, String)(Nothing, strFileData.Substring(2))
                     End If
+                    strFileData = "<Data>" + strFileData + "</Data>"
 
                     Logger.WriteLog(LogCategory.INFO, "Step _34: " + strFileData)
                     'Chuyển đổi dữ liệu sang datatable
@@ -224,7 +225,7 @@ Partial Public Class frmAutoProcessAccount
                     Dim CodeType As Object = MasterClient.getAutoProcessAccount(GetCodeType, 9, UserName, "", "", pRefNo, gBranchCode, "", "", "", "", gDatabaseName)
                     Dim dtUrlType As DataTable = GetAutoProcessAccount(CStr(CodeType), pOraDbConn, gDatabaseName)
 
-                    If Not dtUrlType Is Nothing And dtUrlType.Rows.Count > 0 Then
+                    If Not dtUrlType Is Nothing AndAlso dtUrlType.Rows.Count > 0 Then
                         buyercustomercode = System.Convert.ToString(dtUrlType.Rows(0)(0))
                     End If
 
@@ -262,10 +263,11 @@ Partial Public Class frmAutoProcessAccount
                     Logger.WriteLog(LogCategory.INFO, "Step _35: " + buyercustomercode + "|" + strUser)
 
                     'Call UrL
-                    strFileData = "<Data>" + CallUrl(Endpoint1 + clientId, "", strXmlContent, "Post", strAuthorization) + "</Data>"
-                    If strFileData.Substring(0, 2) = "E:" Then
+                    strFileData = CallUrl(Endpoint1 + clientId, "", strXmlContent, "Post", strAuthorization)
+                    If strFileData.Length >= 2 AndAlso strFileData.Substring(0, 2) = "E:" Then
                         Return New Tuple(Of DataTable, String)(Nothing, strFileData.Substring(2))
                     End If
+                    strFileData = "<Data>" + strFileData + "</Data>"
 
                     Logger.WriteLog(LogCategory.INFO, "Step _36: " + strFileData)
                     'Chuyển đổi dữ liệu sang datatable
