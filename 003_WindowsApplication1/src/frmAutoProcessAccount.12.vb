@@ -93,6 +93,7 @@ Partial Public Class frmAutoProcessAccount
             objResult.Columns.Add("Response")
             Dim objDr As DataRow = objResult.Rows.Add("9999", ex.Message)
         End Try
+        Return objResult
     End Function
 
 
@@ -213,6 +214,9 @@ Partial Public Class frmAutoProcessAccount
             Dim data As Byte() = enc.GetBytes(tcUserAuth.ToString())
 
             Dim Req As HttpWebRequest = DirectCast(HttpWebRequest.Create(lcUrl), HttpWebRequest)
+            If proxyVar IsNot Nothing Then
+                Req.Proxy = proxyVar
+            End If
             Req.Method = "Post"
             Req.ContentType = "application/x-www-form-urlencoded"
 
@@ -270,17 +274,20 @@ Partial Public Class frmAutoProcessAccount
             Req.Timeout = 100000
             ServicePointManager.ServerCertificateValidationCallback = AddressOf AcceptAllCertifications
 
-            Dim buffer As Stream = Req.GetRequestStream()
-            buffer.Write(data, 0, data.Length)
+            Using buffer As Stream = Req.GetRequestStream()
+                buffer.Write(data, 0, data.Length)
+            End Using
 
             Console.WriteLine("Here")
 
-            Dim responseObject As HttpWebResponse = Req.GetResponse()
-            Dim responseStream As Stream = responseObject.GetResponseStream()
-            Dim objSR As New StreamReader(responseStream)
-            Console.WriteLine("Here 2")
+            Using responseObject As HttpWebResponse = Req.GetResponse()
+                Dim responseStream As Stream = responseObject.GetResponseStream()
+                Using objSR As New StreamReader(responseStream)
+                    Console.WriteLine("Here 2")
 
-            tcOutput = objSR.ReadToEnd
+                    tcOutput = objSR.ReadToEnd
+                End Using
+            End Using
             Logger.WriteLog(LogCategory.Debug, "callHTTPURL tcResult :: " & tcOutput)
 
             Logger.WriteLog(LogCategory.Debug, "callHTTPURL :: End")
@@ -294,8 +301,10 @@ Partial Public Class frmAutoProcessAccount
             Try
                 Dim excp As HttpWebResponse = errorResponse
                 Dim errorResponseStream As Stream = errorResponse.GetResponseStream()
-                Dim objSR As New StreamReader(errorResponseStream)
-                tcOutput = objSR.ReadToEnd
+                Using objSR As New StreamReader(errorResponseStream)
+                    tcOutput = objSR.ReadToEnd
+                End Using
+                errorResponse.Close()
                 Logger.WriteLog(LogCategory.Error, "Call URL " & lcUrl & " :: " & tcOutput & " :: " & tcOutput)
                 Return tcOutput
             Catch exps As Exception
