@@ -135,6 +135,7 @@ Partial Public Class frmAutoProcessAccount
 
             Dim base64Signature As String = String.Empty
             Dim clientcertificate As String = String.Empty
+            Dim clientCert As X509Certificate2 = Nothing
             Try
                 Dim dataBytes As Byte() = Encoding.UTF8.GetBytes(apiUrl)
                 ' The certificate is always read from hndbexpimppath, even when p_calledfromexp is
@@ -148,7 +149,7 @@ Partial Public Class frmAutoProcessAccount
 
                 Logger.WriteLog(LogCategory.DebugData, "lcnsdlbocertpsw" & clientcertificate)
 
-                Dim clientCert As X509Certificate2 = New X509Certificate2(clientcertificate, lcnsdlbocertpsw, X509KeyStorageFlags.MachineKeySet Or X509KeyStorageFlags.Exportable)
+                clientCert = New X509Certificate2(clientcertificate, lcnsdlbocertpsw, X509KeyStorageFlags.MachineKeySet Or X509KeyStorageFlags.Exportable)
 
                 Logger.WriteLog(LogCategory.DebugData, "lcnsdlbocertpsw" & clientcertificate)
 
@@ -167,6 +168,9 @@ Partial Public Class frmAutoProcessAccount
             Catch ex As Exception
                 Logger.WriteLog(LogCategory.DebugData, "Digital Sign Not Completed " & clientcertificate & vbNewLine & ex.Message)
                 base64Signature = String.Empty
+                Return New Tuple(Of Boolean, String)(False, "Digital Sign Not Completed " & ex.Message)
+            Finally
+                If clientCert IsNot Nothing Then clientCert.Reset()
             End Try
 
             ' The header is pipe-separated in this order: type|dpid|message|timestamp|signature.
@@ -174,11 +178,12 @@ Partial Public Class frmAutoProcessAccount
 
             Dim NSDLBO_data As String = String.Empty
             Logger.WriteLog(LogCategory.DebugData, "XML Batch Call Started")
-            NSDLBO_data = "S~" + CallUrl(lcnsdlbouploadurl, "", xmlText, "POST", headers) + "~E"
+            Dim NSDLBO_reply As String = CallUrl(lcnsdlbouploadurl, "", xmlText, "POST", headers)
 
-            If NSDLBO_data.Substring(0, 2) = "E~" Then
-                Return New Tuple(Of Boolean, String)(False, NSDLBO_data.Substring(2))
+            If NSDLBO_reply IsNot Nothing AndAlso NSDLBO_reply.StartsWith("E~") Then
+                Return New Tuple(Of Boolean, String)(False, NSDLBO_reply.Substring(2))
             End If
+            NSDLBO_data = "S~" + NSDLBO_reply + "~E"
 
             Dim readxml As New DataTable
             Try
