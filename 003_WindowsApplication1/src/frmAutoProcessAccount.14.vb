@@ -202,10 +202,9 @@ Partial Public Class frmAutoProcessAccount
                 vDirDirtoList = DirDestFile & "\" & sFile & "\"
 
                 vCek_content = Replace(NomorFAS, "'", "")
-                ' Takes the last five characters, with the offset counted from the length after
-                ' quotes are removed. For "123456789" this gives "56789". A value shorter than
-                ' five characters throws here.
-                NoRekening = NomorFAS.Substring(vCek_content.Length - 5, 5)
+                ' Takes the last five characters after quotes are removed. For "123456789" this
+                ' gives "56789". A value shorter than five characters throws here.
+                NoRekening = vCek_content.Substring(vCek_content.Length - 5, 5)
 
                 NOMOR_SKPD = "'" & NoRekening.PadLeft(5, "0"c)
                 datarekeing = LIST_NO_REKENING(NOMOR_SKPD, ",", "")
@@ -262,10 +261,11 @@ Partial Public Class frmAutoProcessAccount
             Return
         End If
 
-        Dim ProcessObj As New Diagnostics.Process
-        ProcessObj.StartInfo.FileName = ctlIMAGING
-        ProcessObj.StartInfo.Arguments = pSourceFile
-        Dim b As Boolean = ProcessObj.Start()
+        Using ProcessObj As New Diagnostics.Process
+            ProcessObj.StartInfo.FileName = ctlIMAGING
+            ProcessObj.StartInfo.Arguments = pSourceFile
+            Dim b As Boolean = ProcessObj.Start()
+        End Using
     End Sub
 
 End Class
