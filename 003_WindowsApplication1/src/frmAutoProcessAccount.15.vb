@@ -111,6 +111,7 @@ Partial Public Class frmAutoProcessAccount
                 x509Store.Open(System.Security.Cryptography.X509Certificates.OpenFlags.ReadOnly)
 
                 Dim x509certificatecection As System.Security.Cryptography.X509Certificates.X509Certificate2Collection = x509Store.Certificates
+                x509Store.Close()
                 ' validOnly is False, so expired or untrusted certificates also match the serial
                 ' number.
                 Dim findResult As System.Security.Cryptography.X509Certificates.X509Certificate2Collection = x509certificatecection.Find(System.Security.Cryptography.X509Certificates.X509FindType.FindBySerialNumber, signer, False)
@@ -178,9 +179,17 @@ Partial Public Class frmAutoProcessAccount
 
             ' Result blocks until the reply arrives. A non-success HTTP status does not throw
             ' here, so the body is parsed whatever the status is.
-            Dim response As HttpResponseMessage = client.PostAsync(urldinasESS_img_store, form).Result
-            Dim responseContent As HttpContent = response.Content
-            Dim jsonContent As String = responseContent.ReadAsStringAsync().Result
+            Dim response As HttpResponseMessage = Nothing
+            Dim jsonContent As String = String.Empty
+            Try
+                response = client.PostAsync(urldinasESS_img_store, form).Result
+                Dim responseContent As HttpContent = response.Content
+                jsonContent = responseContent.ReadAsStringAsync().Result
+            Finally
+                If response IsNot Nothing Then response.Dispose()
+                form.Dispose()
+                client.Dispose()
+            End Try
 
             CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Service, "SimpanTTD : " & jsonContent)
             Dim dt_ReturnJSONSimpanFIle As DataTable = New DataTable
@@ -216,7 +225,7 @@ Partial Public Class frmAutoProcessAccount
                     responseString = "" & CallUrl(urldinasESS_pengajuan, "", postSignature, "path", combainAllData) & ""
                     Dim dtinfo As New DataTable
                     dtinfo = jsn2DT(responseString)
-                    If UCase(dtinfo.Rows(0)("status_eksekusi").ToString.Trim) = "BERHASIL" Then
+                    If dtinfo.Columns.Contains("status_eksekusi") AndAlso UCase(dtinfo.Rows(0)("status_eksekusi").ToString.Trim) = "BERHASIL" Then
 
                         CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Service, "SUKSES EKSEKUSI")
 
@@ -245,6 +254,8 @@ Partial Public Class frmAutoProcessAccount
                     End If
                 Else
                     infoReturnFile = dt_ReturnJSONSimpanFIle.Rows(0)("message").ToString.Trim
+                    CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Service, "message : " & infoReturnFile)
+                    MessageBox.Show("Gagal simpan file : " & infoReturnFile)
                 End If
             End If
 
