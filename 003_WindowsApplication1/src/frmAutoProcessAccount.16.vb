@@ -73,9 +73,8 @@ Partial Public Class frmAutoProcessAccount
 				Else
 					vErrorMessage = vTb_Authen.Rows(0)("Error_Message").ToString
 					Logger.WriteLog(LogCategory.Information, "รายละเอียดข้อความ Error ถอดรหัส: " & vErrorMessage)
-					' Exit Function here returns Nothing rather than a message, so the error
-					' text only reaches the log.
-					Exit Function
+					' The error text is logged and returned as the result.
+					Return vErrorMessage
 				End If
 			Else
 				Return "รายละเอียดข้อความ Error ถอดรหัส: " & vResponse
@@ -131,7 +130,7 @@ Partial Public Class frmAutoProcessAccount
 					Dim vFolderInfo As DirectoryInfo = Directory.CreateDirectory(vFolder)
 				End If
 				Dim vZipPath As String = vFolder & "\" & vFileName
-				Dim vExtractPath As String = vFolder & "\" & vFileName.Replace(vbsep & vbsep, "")
+				Dim vExtractPath As String = vFolder & "\" & Path.GetFileNameWithoutExtension(vFileName.Replace(vbsep & vbsep, ""))
 				' Checked before any write, so a FileName holding ".." or a rooted path cannot
 				' place files outside the AutoProcess folder.
 				If Not IsPathInsideFolder(vFolder, vZipPath) OrElse Not IsPathInsideFolder(vFolder, vExtractPath) Then
