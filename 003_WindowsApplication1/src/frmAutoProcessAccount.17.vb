@@ -60,10 +60,12 @@ Partial Public Class frmAutoProcessAccount
                         _certUser = _dtCheckApp.Rows(0)("JWT").ToString
                     Case Else
                         _errStr = _dtCheckApp.Rows(0)("RESULT_DES").ToString
-                        Return New Tuple(Of Boolean, String)(False, MessageBox.Show("Chưa đăng ký chữ ký số: " & _errStr))
+                        MessageBox.Show("Chưa đăng ký chữ ký số: " & _errStr)
+                        Return New Tuple(Of Boolean, String)(False, "Chưa đăng ký chữ ký số: " & _errStr)
                 End Select
             Else
-                Return New Tuple(Of Boolean, String)(False, MessageBox.Show("Chưa đăng ký chữ ký số: " & _CheckApp))
+                MessageBox.Show("Chưa đăng ký chữ ký số: " & _CheckApp)
+                Return New Tuple(Of Boolean, String)(False, "Chưa đăng ký chữ ký số: " & _CheckApp)
             End If
 
             Dim byteCert As Byte()
@@ -161,6 +163,9 @@ Partial Public Class frmAutoProcessAccount
             _Response = client.PostAsync(_APIURL_Doc, _FormData).Result
             Dim _HttpContent As System.Net.Http.HttpContent = _Response.Content
             Dim _ProcessStatus As String = _HttpContent.ReadAsStringAsync().Result
+            _Response.Dispose()
+            _FormData.Dispose()
+            client.Dispose()
 
             Logger.WriteLog(LogCategory.DEBUG, "+++IMPORT_FILE+++" & _ProcessStatus)
 
@@ -246,6 +251,8 @@ Partial Public Class frmAutoProcessAccount
                     _errStr2 = _dtProcessStatus.Rows(0)("RESULT_DES").ToString.Trim
                     Return New Tuple(Of Boolean, String)(False, _errStr2)
                 End If
+            Else
+                Return New Tuple(Of Boolean, String)(False, _ProcessStatus)
             End If
         Catch ex As Exception
             Logger.WriteLog(LogCategory.ERRO, "ERROR processAccount in [" & userName & "]: " & ex.Message & "" & ex.StackTrace)
