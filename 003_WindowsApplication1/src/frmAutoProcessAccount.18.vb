@@ -230,6 +230,7 @@ Partial Public Class frmAutoProcessAccount
                 ElseIf lcverifiedby = 1 Then
                     showSignature(lcclientcode, lcaccountid, CLIENTSIGNATURE, , , 1)
                 End If
+                If lcverifiedby = 3 Or lcverifiedby = 5 Then showSignature(lcclientcode, lcaccountid, CLIENTSIGNATURE, , , 1)
 
             End If
         Catch ex As Exception
