@@ -125,10 +125,10 @@ Partial Public Class frmAutoProcessAccount
                     Logger.WriteLog(LogCategory.Information, "strsql :" & strSqlSetup)
                     strSqlSetup = CCMService.Common.CommonCryptoEngine.EncryptSql(strSqlSetup, "<SQL_PASSPHRASE>")
                     SQLSTRING = ExecuteQueryinPostgreSql(strSqlSetup, gSqlPassphrase)
-                    Logger.WriteLog(LogCategory.Information, "" & SQLSTRING.Rows.Count)
-                    Logger.WriteLog(LogCategory.Information, "" & Trim(CStr(SQLSTRING.Rows(0)(""))))
                     If SQLSTRING IsNot Nothing Then
+                        Logger.WriteLog(LogCategory.Information, "" & SQLSTRING.Rows.Count)
                         If SQLSTRING.Rows.Count > 0 Then
+                            Logger.WriteLog(LogCategory.Information, "" & Trim(CStr(SQLSTRING.Rows(0)(""))))
                             finalurl = CStr(IIf(Trim(CStr(SQLSTRING.Rows(0)(""))) = "", "", Trim(CStr(SQLSTRING.Rows(0)("")))))
                         End If
                     End If
@@ -185,7 +185,7 @@ Partial Public Class frmAutoProcessAccount
 
                     loginJson = "" & apiClientId.Trim() & "" & globcompanycode.Trim() & "" & apiClientSecret.Trim() & ""
                     Logger.WriteLog(LogCategory.Information, "" & "********")
-                    Logger.WriteLog(LogCategory.Information, "" & loginJson)
+                    Logger.WriteLog(LogCategory.Information, "" & "********")
                     loginPayload = "" & EncryptAES(loginJson, encryptionKey) & ""
                     Logger.WriteLog(LogCategory.Information, "" & loginPayload)
                     client_login.Encoding = System.Text.Encoding.UTF8
@@ -221,7 +221,7 @@ Partial Public Class frmAutoProcessAccount
                         Logger.WriteLog(LogCategory.Information, "" & "********")
                     Catch ex As Exception
                         Logger.WriteLog(LogCategory.Information, "" & ex.Message & ex.StackTrace)
-                        Return Tuple.Create(True, ex.Message, String.Empty)
+                        Return Tuple.Create(False, ex.Message, String.Empty)
                     End Try
                 End If
 
@@ -284,7 +284,7 @@ Partial Public Class frmAutoProcessAccount
                         DownloadFileFromUrl(weburl, localFilePath)
                     End If
                 Catch ex As Exception
-                    Return Tuple.Create(True, uploadstring & "", String.Empty)
+                    Return Tuple.Create(False, uploadstring & "", String.Empty)
                 End Try
 
                 Dim dtFullCurrentlystrikedoffapi As New DataTable
@@ -303,6 +303,7 @@ Partial Public Class frmAutoProcessAccount
                 For partIndex As Integer = 0 To parts.Count - 1
 
                     strjsonresponse = parts(partIndex)
+                    If strjsonresponse.Trim() = "" Then Continue For
                     strjsonresponse = strjsonresponse.Replace(vbCrLf, "")
                     strjsonresponse = strjsonresponse.Replace(vbTab, "")
 
@@ -358,6 +359,7 @@ Partial Public Class frmAutoProcessAccount
                         dtFullCurrentlystrikedoffapi.Rows.Add(statusData("applicationnumber"), statusData("errormessage"), statusData("Accountstatus"), "")
                     Catch ex As Exception
                         Logger.WriteLog(LogCategory.Information, "" & ex.Message & ex.StackTrace)
+                        Continue For
                     End Try
 
                     If dtFullCurrentlystrikedoffapi.Columns.Contains("errormessage") Then
@@ -452,12 +454,14 @@ Partial Public Class frmAutoProcessAccount
                         Logger.WriteLog(LogCategory.Information, "" & updateResponseDecrypted)
                     End If
 
+                    Dim cmd As OracleCommand = Nothing
+                    Dim tr As OracleTransaction = Nothing
                     Try
                         Logger.WriteLog(LogCategory.Information, "" & dtFullCurrentlystrikedoffapi.Columns.Contains("errormessage"))
                         If dtFullCurrentlystrikedoffapi.Columns.Contains("errormessage") Then
 
-                            Dim cmd As OracleCommand = p_oracleconnection.CreateCommand()
-                            Dim tr As OracleTransaction = p_oracleconnection.BeginTransaction()
+                            cmd = p_oracleconnection.CreateCommand()
+                            tr = p_oracleconnection.BeginTransaction()
 
                             Dim sql As String = String.Empty
 
@@ -550,6 +554,10 @@ Partial Public Class frmAutoProcessAccount
                         End If
                     Catch ex As Exception
                         Logger.WriteLog(LogCategory.Information, "" & ex.Message & ex.StackTrace)
+                        If tr IsNot Nothing Then tr.Rollback()
+                    Finally
+                        If tr IsNot Nothing Then tr.Dispose()
+                        If cmd IsNot Nothing Then cmd.Dispose()
                     End Try
 
                     ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12 Or SecurityProtocolType.Tls13
@@ -632,6 +640,8 @@ Partial Public Class frmAutoProcessAccount
                             End If
                         End If
                     Catch ex As Exception
+                        Logger.WriteLog(LogCategory.Information, "" & ex.Message & ex.StackTrace)
+                        dtFullCurrentlystrikedoffapi.Rows.Add(applicationnumber, ex.Message, "", "")
                         dtFullCurrentlyexcise = Nothing
                     End Try
 
@@ -773,20 +783,23 @@ Partial Public Class frmAutoProcessAccount
                                     Logger.WriteLog(LogCategory.Information, "" & documentFileName)
 
                                     Dim fileBytes As Byte() = CType(dtDocuments.Rows(docIndex)(""), Byte())
-                                    Dim fsOutput As New FileStream(localFilePath, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+                                    Dim fsOutput As New FileStream(localFilePath, FileMode.Create, FileAccess.ReadWrite)
                                     fsOutput.Write(fileBytes, 0, fileBytes.Length)
                                     fsOutput.Close()
                                     fsOutput = Nothing
 
                                     Dim sftpSource As New SftpClient(serverUrl.Substring(7), Convert.ToInt32(serverPort), serverUsername.Trim(), serverPassword.Trim())
-                                    sftpSource.Connect()
                                     Dim sftpArchive As SftpClient
+                                    Try
+                                        sftpSource.Connect()
                                     If sftpSource.IsConnected Then
                                         Using uploadStream As Stream = File.OpenRead(localFilePath)
                                             sftpSource.UploadFile(uploadStream, Path.GetFileName(localFilePath))
                                         End Using
                                     End If
-                                    sftpSource.Dispose()
+                                    Finally
+                                        sftpSource.Dispose()
+                                    End Try
 
                                     Logger.WriteLog(LogCategory.Information, "" & localFilePath)
                                     Logger.WriteLog(LogCategory.Information, "" & weburl)
@@ -797,7 +810,8 @@ Partial Public Class frmAutoProcessAccount
                                     Logger.WriteLog(LogCategory.Information, "" & "********")
 
                                     sftpArchive = New SftpClient(p_accessip, Convert.ToInt32(p_accessportnumber), p_accessusername.Trim(), p_accesspassword.Trim())
-                                    sftpArchive.Connect()
+                                    Try
+                                        sftpArchive.Connect()
                                     Logger.WriteLog(LogCategory.Information, "" & sftpArchive.IsConnected)
 
                                     If sftpArchive.IsConnected Then
@@ -832,10 +846,12 @@ Partial Public Class frmAutoProcessAccount
                                         sqlFinal += ""
                                         sqlFinal = sqlFinal & "" & lastApplicationNumber & ""
                                         Logger.WriteLog(LogCategory.Information, "" & sqlFinal)
-                                        updateResult = ExecuteNonQueryinPostgreSql(strsql, gSqlPassphrase)
+                                        updateResult = ExecuteNonQueryinPostgreSql(sqlFinal, gSqlPassphrase)
                                         Logger.WriteLog(LogCategory.Information, "")
                                     End If
-                                    sftpArchive.Dispose()
+                                    Finally
+                                        sftpArchive.Dispose()
+                                    End Try
                                     remoteFolder = ""
                                 Next
                                 uploadDone = True
