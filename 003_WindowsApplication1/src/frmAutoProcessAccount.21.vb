@@ -162,7 +162,7 @@ Partial Public Class frmAutoProcessAccount
                         ' not copied onto itself and then deleted.
                         If UCase(pvServerFile) <> UCase(pvLocalFile) Then
                             Dim blnCopied As Boolean = CopyServerFile(pvServerFile, pvLocalFile)
-                            Dim blnDeleted As Boolean = DeleteServerFile(pvServerFile)
+                            Dim blnDeleted As Boolean = blnCopied AndAlso DeleteServerFile(pvServerFile)
                         End If
 
                         If QueueName = "Kyc" Then
@@ -212,10 +212,11 @@ Partial Public Class frmAutoProcessAccount
                             ' complement, so 200 becomes -56 and 127 stays 127.
                             Dim pvRequestData As SByte() = Array.ConvertAll(Of Byte, SByte)(pvFileData, Function(b) CSByte(If(b > 127, CInt(b) - 256, CInt(b))))
                             Dim pvResponseData As SByte() = okraService.SubmitKraRequest(pvRequestData, pvUserID, pvReturnFromKRAWebService, pvAuthkey, pvPosCode)
+                            okraService.Close()
                             ' This is the reverse mapping, so -56 becomes 200.
                             Dim pvResponseBytes As Byte() = Array.ConvertAll(Of SByte, Byte)(pvResponseData, Function(s) CByte(If(s < 0, CInt(s) + 256, CInt(s))))
-                            ' ASCII decoding turns every byte above 127 into "?".
-                            Dim pvResponseText As String = Encoding.ASCII.GetString(pvResponseBytes)
+                            ' The reply bytes are decoded as UTF-8.
+                            Dim pvResponseText As String = Encoding.UTF8.GetString(pvResponseBytes)
                             pvResponseXML = pvResponseText.Replace("", "").Replace("", "").Replace("", "").Replace("", "").Replace("", "<<")
                             Logger.WriteLog(LogCategory.Debug, "" & pvResponseXML)
 
@@ -363,6 +364,8 @@ Partial Public Class frmAutoProcessAccount
                                 dsXMLMasterDetail = XElementToDataSet(pvPanVerifyResult, "root")
                                 dtAccountDetailNew = dsXMLMasterDetail.Tables(0)
                             End If
+
+                            kraService.Close()
 
                             pvMsg = dsXMLMasterDetail.GetXml
                             Logger.WriteLog(LogCategory.Debug, "Msg " & pvMsg)
