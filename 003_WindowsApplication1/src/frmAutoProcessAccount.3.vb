@@ -77,6 +77,7 @@ Partial Public Class frmAutoProcessAccount
         If e.KeyCode.Equals(Keys.Escape) Then
             ' Answering No leaves the screen open and skips the rest of this handler.
             If CommonFuction.ShowMessage("Are you sure you want to close this screen?", Nothing, MessageBoxButtons.YesNo, MessageBoxIcon.Question, Me) = DialogResult.No Then Exit Sub
+            closeform()
         ElseIf e.Control Then
             Select Case e.KeyCode
                 Case Keys.R
