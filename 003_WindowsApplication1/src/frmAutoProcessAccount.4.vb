@@ -108,8 +108,9 @@ Partial Public Class frmAutoProcessAccount
         For lci = 0 To loarrylist.Count - 1
             ' Every list element must be non-null, or ToString throws; an empty list writes only
             ' EXEC and the name.
-            lcreturnvalue = lcreturnvalue & loarrylist(lci).ToString & "','"
+            lcreturnvalue = lcreturnvalue & If(lci = 0, " '", "','") & loarrylist(lci).ToString
         Next
+        If loarrylist.Count > 0 Then lcreturnvalue = lcreturnvalue & "'"
         writer.WriteLine(lcreturnvalue)
         ' GO ends the batch for SQL script tools.
         writer.WriteLine("GO")
