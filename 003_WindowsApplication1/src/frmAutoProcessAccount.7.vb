@@ -15,8 +15,8 @@ Partial Public Class frmAutoProcessAccount
     ''' saved with one procedure call at the end.
     ''' </summary>
     Private Function DoAutoProcessFirstSteptoItraderBackend(myRowHandle As Integer) As Object
+        Dim objConn As New OracleConnection
         Try
-            Dim objConn As New OracleConnection
             ' This one connection is passed to every step and to the final procedure, so it must
             ' stay open until the save.
             Dim strConString As String = "" & strDBUserID & "" & strDBPassword & "" & strDBServer(0) & ""
@@ -188,7 +188,7 @@ Partial Public Class frmAutoProcessAccount
                 If arrDownloadResult.Count > 0 Then
                     Dim strFirstResult As String = arrDownloadResult(0)
                     Dim arrResultParts As String() = strFirstResult.Split("~"c)
-                    If arrResultParts.Count > 0 Then
+                    If arrResultParts.Count > 1 Then
                         Dim strResultStatus As String = arrResultParts(1)
                         If strResultStatus = "" Then blnSkipItraderUpload = True
                     End If
@@ -337,6 +337,7 @@ Partial Public Class frmAutoProcessAccount
             ' Any exception ends the run at that step. Later steps and the save do not happen, and
             ' the error is logged against this form.
             CommonFunctions.DatalogException(ex, Me)
+            objConn.Close()
         End Try
     End Function
 
