@@ -100,6 +100,7 @@ Partial Public Class frmAutoProcessAccount
                                 emailsuccessTalist = emailsuccessTalist & privilegeNo & "<br>"
                                 chkdoubleentry = True
                             Else
+                                retTranTypeCode = String.Empty
                                 fetchUsercnt = _clsmastersetting.getAutoProcessAccount(gp.ss_Schema_Name, 8, "", "", "", privilegeNo, "", "", "", "", "", gp.ss_Cust_No)
                                 dtTerminalapp = gp.modExecuteQuery(fetchUsercnt, conLAcc, gp.ss_Cust_No)
                                 If dtTerminalapp IsNot Nothing AndAlso dtTerminalapp.Rows.Count > 0 Then
@@ -156,11 +157,11 @@ Partial Public Class frmAutoProcessAccount
                                             If Not mComDwnloadIsClientActive(SftpUrl & tranVoucherNo) Then
                                                 Logger.WriteLog(LogCategory.INFO, "Data Is Inactive For ")
                                                 SplashScreenManager.CloseForm(False)
-                                                ' This Exit Function leaves the whole method, so
-                                                ' remaining privileges and client rows are never
-                                                ' processed, and the caller gets Nothing instead of
-                                                ' a tuple.
-                                                Exit Function
+                                                ' The inactive privilege is recorded and the loop
+                                                ' moves on to the next privilege.
+                                                CallOccuranceLogging = CallOccuranceLogging & privilegeNo & " : Data Is Inactive,"
+                                                emailsuccessTalist = emailsuccessTalist & privilegeNo & " : Data Is Inactive</br>"
+                                                Continue For
                                             End If
                                         End If
                                     Catch exFolder As Exception
