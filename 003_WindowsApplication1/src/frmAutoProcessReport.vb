@@ -171,6 +171,7 @@ Public Class frmAutoProcessReport
         ' results go through the shared export settings path.
         If Me.grvwpmla.RowCount > 60000 Then
             Dim sFile = to_file(gcReportPath)
+            If sFile = "" Then Exit Sub
             Dim com = ExportGridToExcel(Me.grvwpmla, sFile, "")
             XtraMessageBox.Show(Me, LogMessage.SuccessExport, LogMessage.ReportCaption & Me.Text, MessageBoxButtons.OK)
         Else
