@@ -76,13 +76,13 @@ Partial Public Class frmAutoProcessSetting
                 ' Only the first row is used. A flag counts as set only when its column equals
                 ' "Y", compared without case. If no row comes back, every control keeps its
                 ' current value.
-                chkclientverifyFlag.Checked = IIf(dt.Rows(0)("sclientverifyflag") = "Y", True, False)
-                chkCDSLExport.Checked = IIf(dt.Rows(0)("scdslexportflag") = "Y", True, False)
-                chkNSDLExport.Checked = IIf(dt.Rows(0)("snsdlexportflag") = "Y", True, False)
-                chkUCCExportflag.Checked = IIf(dt.Rows(0)("succexportflag") = "Y", True, False)
-                chkClientTransmit.Checked = IIf(dt.Rows(0)("sNDMLTransmitFlag") = "Y", True, False)
-                chkNDMLKRAExport.Checked = IIf(dt.Rows(0)("sNDMLKRAExportFlag") = "Y", True, False)
-                chkCVLKraFlag.Checked = IIf(dt.Rows(0)("scvlexportflag") = "Y", True, False)
+                chkclientverifyFlag.Checked = IIf(dt.Rows(0)("sclientverifyflag").ToString = "Y", True, False)
+                chkCDSLExport.Checked = IIf(dt.Rows(0)("scdslexportflag").ToString = "Y", True, False)
+                chkNSDLExport.Checked = IIf(dt.Rows(0)("snsdlexportflag").ToString = "Y", True, False)
+                chkUCCExportflag.Checked = IIf(dt.Rows(0)("succexportflag").ToString = "Y", True, False)
+                chkClientTransmit.Checked = IIf(dt.Rows(0)("sNDMLTransmitFlag").ToString = "Y", True, False)
+                chkNDMLKRAExport.Checked = IIf(dt.Rows(0)("sNDMLKRAExportFlag").ToString = "Y", True, False)
+                chkCVLKraFlag.Checked = IIf(dt.Rows(0)("scvlexportflag").ToString = "Y", True, False)
                 ctxtBSEUploadUrl.Text = dt.Rows(0)("sbsetransmiturl").ToString.Trim
                 ctxtBSEUserID.Text = dt.Rows(0)("sBseUserId").ToString.Trim
                 ctxtBSEPassword.Text = dt.Rows(0)("sBsePassword").ToString.Trim
@@ -96,7 +96,7 @@ Partial Public Class frmAutoProcessSetting
                 ctxtCDSLUserId.Text = dt.Rows(0)("sCDSLUserId").ToString.Trim
                 ctxtCDSLPassword.Text = dt.Rows(0)("sCDSLpassword").ToString.Trim
                 ctxtCDSLEncryptKey.Text = dt.Rows(0)("sCDSLEncryptKey").ToString.Trim
-                chkCDSLDigiSign.Checked = IIf(dt.Rows(0)("sCDSLEncryptFlag") = "Y", True, False)
+                chkCDSLDigiSign.Checked = IIf(dt.Rows(0)("sCDSLEncryptFlag").ToString = "Y", True, False)
                 ctxtCDSLCerSerialNo.Text = dt.Rows(0)("sCDSLCerSerialNo").ToString.Trim
                 ctxtndmluserid.Text = dt.Rows(0)("shi_userid").ToString.Trim
                 ctxtndmlPassword.Text = dt.Rows(0)("shi_pswd").ToString.Trim
