@@ -225,13 +225,13 @@ Err_Renamed:
                     End If
                 End If
                 lcInsExec = ""
-                lcInsExec = " update tblsmstype set  csmsmessage='" & grvwSMSsetting.GetRowCellValue(Iloop, "CSMSMESSAGE").ToString().Trim().Replace("'", "") & "'," & _
-                            " cmessageheader='" & grvwSMSsetting.GetRowCellValue(Iloop, "CMESSAGEHEADER").ToString.Trim().Replace("'", "") & "'," & _
-                            " cmessagefooter='" & grvwSMSsetting.GetRowCellValue(Iloop, "CMESSAGEFOOTER").ToString.Trim().Replace("'", "") & "'," & _
+                lcInsExec = " update tblsmstype set  csmsmessage='" & grvwSMSsetting.GetRowCellValue(Iloop, "CSMSMESSAGE").ToString().Trim().Replace("'", "''") & "'," & _
+                            " cmessageheader='" & grvwSMSsetting.GetRowCellValue(Iloop, "CMESSAGEHEADER").ToString.Trim().Replace("'", "''") & "'," & _
+                            " cmessagefooter='" & grvwSMSsetting.GetRowCellValue(Iloop, "CMESSAGEFOOTER").ToString.Trim().Replace("'", "''") & "'," & _
                             " csendsms='" & grvwSMSsetting.GetRowCellValue(Iloop, "CSENDSMS").ToString.Trim().Replace("'", "") & "'," & _
-                            " cemailsubject='" & grvwSMSsetting.GetRowCellValue(Iloop, "CEMAILSUBJECT").ToString.Trim().Replace("'", "") & "'," & _
-                            " cemailbody='" & grvwSMSsetting.GetRowCellValue(Iloop, "CEMAILBODY").ToString.Trim().Replace("'", "") & "'," & _
-                            " crejectemailbody='" & grvwSMSsetting.GetRowCellValue(Iloop, "CREJECTEMAILBODY").ToString.Trim().Replace("'", "") & "'" & _
+                            " cemailsubject='" & grvwSMSsetting.GetRowCellValue(Iloop, "CEMAILSUBJECT").ToString.Trim().Replace("'", "''") & "'," & _
+                            " cemailbody='" & grvwSMSsetting.GetRowCellValue(Iloop, "CEMAILBODY").ToString.Trim().Replace("'", "''") & "'," & _
+                            " crejectemailbody='" & grvwSMSsetting.GetRowCellValue(Iloop, "CREJECTEMAILBODY").ToString.Trim().Replace("'", "''") & "'" & _
                             " where nsmstype=" & grvwSMSsetting.GetRowCellValue(Iloop, "NSMSTYPE") & " and csmsdesc ='" & grvwSMSsetting.GetRowCellValue(Iloop, "CSMSDESC").ToString().Replace("'", "''") & "'"
                 Try
                     lnExec = LD_Execute(lcInsExec)
