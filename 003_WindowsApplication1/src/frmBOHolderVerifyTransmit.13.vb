@@ -88,7 +88,7 @@ Partial Public Class frmBoHolderVerifyTransmit
                 Dim lcrecord As String
                 lcrecord = ""
 
-                lcrecord = lcval.GetRecord(lcBOalectedSQL, CInt(gEncryptDecrypt))
+                lcrecord = lcval.GetRecord(lcBOalectedSQL, If(gEncryptDecrypt = "Y", 1, 0))
 
                 ' Only a lookup result of exactly "1" opens frmclmastinst. Any other result,
                 ' including an empty one, opens FrmClientMaster_New instead.
@@ -215,7 +215,7 @@ Partial Public Class frmBoHolderVerifyTransmit
                             Logger.WriteLog(LogCategory.GUI, "Query after Encryption  " + GetEmailQuery)
                         End If
 
-                        EMailIdClient1 = ValidateFunObj.GetRecord(GetEmailQuery, CInt(gEncryptDecrypt))
+                        EMailIdClient1 = ValidateFunObj.GetRecord(GetEmailQuery, If(gEncryptDecrypt = "Y", 1, 0))
                     End If
                     If BoHolderFirstId.Trim <> "" Then
                         Dim GetBoHolderEmailQuery As String = "Select emailid from classdb.BoHolder where del_ind<>'Y' and accountid='" & BoHolderFirstId.Replace("'", "''") & "'"
@@ -228,7 +228,7 @@ Partial Public Class frmBoHolderVerifyTransmit
                             Logger.WriteLog(LogCategory.GUI, "Query after Encryption  " + GetBoHolderEmailQuery)
                         End If
 
-                        EMailIdClient2 = ValidateFunObj.GetRecord(GetBoHolderEmailQuery, CInt(gEncryptDecrypt))
+                        EMailIdClient2 = ValidateFunObj.GetRecord(GetBoHolderEmailQuery, If(gEncryptDecrypt = "Y", 1, 0))
 
                     End If
                     If BoHolderSecondId.Trim <> "" Then
@@ -243,12 +243,12 @@ Partial Public Class frmBoHolderVerifyTransmit
                         WaitForm.Instance("GetWait", Nothing) = True
                         ' A new SmtpClient is built for each qualifying row, and Send blocks until
                         ' that row's message is handed off.
-                        Dim smClient As New System.Net.Mail.SmtpClient
+                        Using smClient As New System.Net.Mail.SmtpClient
                         smClient.Credentials = New System.Net.NetworkCredential(gEmailName, gEmailPassword)
                         smClient.Host = gEmailHost
                         smClient.Port = gEmailPort
                         smClient.EnableSsl = gEmailSsl
-                        Dim email_login As New System.Net.Mail.MailMessage
+                        Using email_login As New System.Net.Mail.MailMessage
                         email_login.From = New System.Net.Mail.MailAddress(gEmailFrom)
                         If EMailIdClient1.Trim <> "" Then
                             email_login.[To].Add(New System.Net.Mail.MailAddress(EMailIdClient1))
@@ -259,6 +259,8 @@ Partial Public Class frmBoHolderVerifyTransmit
                         email_login.Subject = "Verification of BO Holder Information has been done for the ClientCode " & ClientCode & "."
                         email_login.Body = ClientEmailString
                         smClient.Send(email_login)
+                        End Using
+                        End Using
                         mailcnt = mailcnt + 1
                     End If
                     ClientCode = ""
@@ -280,6 +282,7 @@ Partial Public Class frmBoHolderVerifyTransmit
                 End If
             End If
         Catch ex As Exception
+            WaitForm.Instance("GetWait", Nothing) = False
             ShowException(ex, Me)
         End Try
     End Sub
