@@ -46,8 +46,23 @@ Partial Public Class frmBankDetailMaster
         Try
             strldbank = oclsclientmaster.getLDBankdetails(GetAxis_data, 3, ctxtclientcode.Text, CStr(flg), sRights, strConnection)
             dtldbank = Fillstrdtset(strldbank, strConnection)
-            ' The grid and editors are filled only when rows come back. The editors below are not
-            ' reset here, so an empty result leaves their earlier values in place.
+            ' The grid and editors are filled only when rows come back. The editors are blanked
+            ' first, so an empty result leaves them empty.
+            leMFBankName.EditValue = ""
+            leMFBankName.Text = ""
+            leMFbankactype.EditValue = ""
+            leMFbankactype.Text = ""
+            leMFbankpoaflag.EditValue = ""
+            leMFbankpoaflag.Text = ""
+            leMFproddesc.EditValue = Nothing
+            leMFbankdefaultmode.EditValue = ""
+            leMFbankdefaultmode.Text = ""
+            ctxtMFbankacno.Text = ""
+            ctxtMFbrcode.Text = ""
+            ctxtMFbankmicr.Text = ""
+            ctxtldmfbankupiid.Text = ""
+            lemupiopt.EditValue = ""
+            lemupiopt.Text = ""
             If dtldbank.Rows.Count > 0 Then
                 grConMFBankDetails.DataSource = dtldbank.DefaultView
                 ' Once bound, the grid cannot be edited.
@@ -76,9 +91,9 @@ Partial Public Class frmBankDetailMaster
                 ctxtMFbankmicr.Text = grvwMFBankDetails.GetRowCellValue(0, CommonBook.IFSC).ToString
                 Call grvwMFBankDetails.GetRowCellValue(0, CommonBook.BANK_CODE).ToString.Trim()
 
-                ctxtldmfbankupiid.Text = grVwldbankdetails.GetRowCellValue(0, CommonBook.UPI_HANDLE)
-                lemupiopt.EditValue = grVwldbankdetails.GetRowCellValue(0, CommonBook.CODE_SUB_TYPE).ToString
-                lemupiopt.Text = grVwldbankdetails.GetRowCellValue(0, CommonBook.CODE_SUB_TYPE).ToString
+                ctxtldmfbankupiid.Text = grvwMFBankDetails.GetRowCellValue(0, CommonBook.UPI_HANDLE)
+                lemupiopt.EditValue = grvwMFBankDetails.GetRowCellValue(0, CommonBook.CODE_SUB_TYPE).ToString
+                lemupiopt.Text = grvwMFBankDetails.GetRowCellValue(0, CommonBook.CODE_SUB_TYPE).ToString
             End If
 
         Catch ex As Exception
@@ -235,21 +250,24 @@ Partial Public Class frmBankDetailMaster
                 ddatepennydrop.Visible = True
                 lblcdslpeny.Visible = True
                 lblcdslname.Visible = True
+                ctxtpennydrop.Text = ""
+                ctxtcdslpennyname.Text = ""
+                ddatepennydrop.Text = ""
                 Dim clientConnectionString As Object = ldconnectionstring()
                 Dim clientConnection As String = clsClientole.CCMInitconnection(tcSqlsource, tcSqluser, tcSqlUsercredential)
                 ' The penny-drop lookup runs only when the connection result starts with "WC". Any
                 ' other result shows a message and leaves the sub. The penny-drop controls stay
-                ' visible but keep whatever they showed before.
+                ' visible but are left blank.
                 If clientConnection.Substring(0, 2) <> "WC" Then
                     MsgBox("UCC is Down Please Try after sometime")
                     Exit Sub
                 End If
                 ' The lookup uses the account number and IFSC boxes filled above, so it has to run
-                ' after them. The penny-drop fields are not cleared in this sub. When no row comes
-                ' back, they keep their earlier text.
+                ' after them. The penny-drop fields are blanked above. When no row comes
+                ' back, they stay empty.
                 Dim dttable As DataTable = clsekyc.getPennydropcount(clsClientole, ctxtcdslacno.Text.Trim, ctxtcdslIFSC.Text.Trim, True, "")
                 If dttable.Rows.Count > 0 Then
-                    ctxtpennydrop.Text = dttable.Rows(0)("RESPONSE").Trim
+                    ctxtpennydrop.Text = dttable.Rows(0)("RESPONSE").ToString.Trim
 
                     ctxtcdslpennyname.Text = dttable.Rows(0)("NAME_AS_PER_BANK").ToString.Trim
 
@@ -263,6 +281,7 @@ Partial Public Class frmBankDetailMaster
                 ddatepennydrop.Visible = False
                 lblcdslpeny.Visible = False
                 lblcdslpennyname.Visible = False
+                lblcdslname.Visible = False
             End If
         Catch ex As Exception
             common_error_handling(ex, Me)
