@@ -134,7 +134,7 @@ Partial Public Class frmBankDetailMaster
                 ' values left from before.
                 ddt = getPennydropcount(penewconn, ctxtnsdlacno.Text.Trim, ctxtnsdlIFSCCode.Text.Trim, True, "")
                 If ddt.Rows.Count > 0 Then
-                    ctxtnsdlpennyflag.Text = ddt.Rows(0)("nsdlpenflag").Value
+                    ctxtnsdlpennyflag.Text = ddt.Rows(0)("nsdlpenflag").ToString.Trim
                     ctxtnsdlpannyname.Text = ddt.Rows(0)("nsdlpanname").ToString.Trim
                     dnsdlpennydate.Text = ddt.Rows(0)("nsdlpendate").ToString.Trim
                 End If
