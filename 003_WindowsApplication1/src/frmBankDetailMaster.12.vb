@@ -37,8 +37,8 @@ Partial Public Class frmBankDetailMaster
         If SCoArcd = "" Then Exit Sub
         Try
             Dim intRowHandle As Integer = grVwldbankdetails.FocusedRowHandle
-            ' Edits on row handle 0 are not processed here.
-            If e.RowHandle = 0 Then Exit Sub
+            ' Edits outside a data row are not processed here.
+            If e.RowHandle < 0 Then Exit Sub
 
             If e.Column.FieldName = "bactivecol" Then
                 ' Only a value of 1 writes "Active"; clearing the flag leaves cstatuscol as it
@@ -102,8 +102,9 @@ Partial Public Class frmBankDetailMaster
 
     Private Function fnGetCheckBankCode(v1 As String) As String
         Try
-            ' Returns "1001" when more than one row matches v1, the first column of the match when
-            ' exactly one, and "" when none. An exception after this line leaves "1001".
+            ' Returns "1001" when more than one row matches v1 and the user declines another, the
+            ' first column of the match when exactly one, and "" when none or the user accepts
+            ' another. An exception after this line leaves "1001".
             fnGetCheckBankCode = "1001"
 
             Dim strQuer As String = ""
@@ -114,8 +115,12 @@ Partial Public Class frmBankDetailMaster
                 If drcnt1.Rows.Count > 1 Then
 
 
-                    Dim pcResult As DialogResult = XtraMessageBox.Show("IFS code is existing already....Do you want to create another..??")
-                    fnGetCheckBankCode = "1001"
+                    Dim pcResult As DialogResult = XtraMessageBox.Show("IFS code is existing already....Do you want to create another..??", Me.Text, MessageBoxButtons.YesNo)
+                    If pcResult = DialogResult.Yes Then
+                        fnGetCheckBankCode = ""
+                    Else
+                        fnGetCheckBankCode = "1001"
+                    End If
                 Else
                     fnGetCheckBankCode = drcnt1.Rows(0)(0).ToString().Trim()
 
