@@ -42,8 +42,8 @@ Partial Public Class frmBankDetailMaster : Inherits DevExpress.XtraEditors.XtraF
 
                 If e.PrevFocusedColumn.FieldName = "BankLedgerID" Then
 
-                    ' Row 0 never gets the defaults below, even after a ledger is chosen.
-                    If view.FocusedRowHandle = 0 Then
+                    ' Only real data rows, including row 0, get the defaults below.
+                    If view.FocusedRowHandle < 0 Then
                         Exit Sub
                     End If
                     If view.GetRowCellValue(view.FocusedRowHandle, "BankLedgerID").ToString().Trim() = "" Then
@@ -69,7 +69,7 @@ Partial Public Class frmBankDetailMaster : Inherits DevExpress.XtraEditors.XtraF
                             view.SetRowCellValue(view.FocusedRowHandle, "OpeningBalance", 0)
                         End If
 
-                        If (IsDBNull(view.GetRowCellValue(view.FocusedRowHandle, "DefaultBank")) Or view.GetRowCellValue(view.FocusedRowHandle, "DefaultBank") = Nothing) Then
+                        If (IsDBNull(view.GetRowCellValue(view.FocusedRowHandle, "DefaultBank")) OrElse view.GetRowCellValue(view.FocusedRowHandle, "DefaultBank") = Nothing) Then
                             view.SetRowCellValue(view.FocusedRowHandle, "DefaultBank", "Unchecked")
                         End If
 
@@ -138,7 +138,7 @@ Partial Public Class frmBankDetailMaster : Inherits DevExpress.XtraEditors.XtraF
                             view.SetRowCellValue(view.FocusedRowHandle, view.Columns.Item("OpeningBalance"), mstrUnderGroupHead)
                             If g_Configuration_Master(16) = "No" Then
                                 If view.GetRowCellValue(view.FocusedRowHandle, "UnderGroup").ToString().ToUpper().Trim() = "BANK ACCOUNTS" Then
-                                    view.SetRowCellValue(view.FocusedRowHandle, "RecordEndDate", "Unchecked")
+                                    view.SetRowCellValue(view.FocusedRowHandle, "DefaultBank", "Unchecked")
                                 End If
                             End If
                         End If
@@ -179,7 +179,6 @@ Partial Public Class frmBankDetailMaster : Inherits DevExpress.XtraEditors.XtraF
                         End If
 
                     ElseIf e.PrevFocusedColumn.FieldName = "DateEnteredBank" Then
-                        view.SetRowCellValue(view.FocusedRowHandle, "DateEnteredBank", "1900/01/01")
                         If IsDBNull(view.GetRowCellValue(view.FocusedRowHandle, "DateEnteredBank")) Then
                             view.SetRowCellValue(view.FocusedRowHandle, "DateEnteredBank", "1900/01/01")
                         End If
