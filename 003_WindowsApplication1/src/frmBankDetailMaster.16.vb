@@ -58,13 +58,13 @@ Partial Public Class frmBankDetailMaster
             End If
             ' The client name comes from the first grid row; the name on the form is used when
             ' that cell is blank.
-            If IsDBNull(grVwldbankdetails.GetRowCellValue(0, "Client_Name").ToString) Or grVwldbankdetails.GetRowCellValue(0, "Client_Name").ToString = "" Then
+            If Convert.ToString(grVwldbankdetails.GetRowCellValue(0, "Client_Name")) = "" Then
                 clientName = ctxtClientName.Text
             Else
                 clientName = grVwldbankdetails.GetRowCellValue(0, "Client_Name")
             End If
             'Added on 10072020 for avoiding repeated alert message as This bank detail is being used in Payment/Receipt. Do you want to change the details
-            If leldBankName.Text.Trim <> grVwldbankdetails.GetRowCellValue(0, "BankName").ToString.Trim Or ctxtldbankacno.Text.Trim <> grVwldbankdetails.GetRowCellValue(0, "Account_no").ToString.Trim Then
+            If leldBankName.Text.Trim <> Convert.ToString(grVwldbankdetails.GetRowCellValue(0, "BankName")).Trim Or ctxtldbankacno.Text.Trim <> Convert.ToString(grVwldbankdetails.GetRowCellValue(0, "Account_no")).Trim Then
                 ' Yes rebuilds the whole bank grid with the entered bank on top. No goes on to the
                 ' payment/receipt usage check and edits row 0 in place.
                 If XtraMessageBox.Show("This bank detail is being used in Payment/Receipt. Do you want to change the details?", "elraLia CCM", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
@@ -74,7 +74,7 @@ Partial Public Class frmBankDetailMaster
                     Dim tmprow As DataRow
                     For i As Integer = 0 To grVwldbankdetails.RowCount - 1 'For defaulting At PayableMf we are marking bank as 'D' after user click on yes.
                         salesNo.Add(grVwldbankdetails.GetRowCellValue(i, "Flag").ToString)
-                        Dim rowhandle As Integer = grVwldbankdetails.FocusedRowHandle
+                        Dim rowhandle As Integer = i
                         grVwldbankdetails.SetRowCellValue(rowhandle, "DelFlag", "D")
                     Next
 
@@ -103,7 +103,7 @@ Partial Public Class frmBankDetailMaster
                     tmprow("EncodedBy") = ""
                     tmprow("FirmSr") = 0
                     tmprow("SRJNO") = 1
-                    tmprow("Flag") = grVwldbankdetails.GetRowCellValue(0, "Flag").ToString
+                    tmprow("Flag") = Convert.ToString(grVwldbankdetails.GetRowCellValue(0, "Flag"))
                     tmprow("DPID") = ""
                     tmprow("UPIID") = ctxtldmbankupiid.Text
                     tmprow("UpdateIfsc") = "False"
@@ -179,7 +179,7 @@ Partial Public Class frmBankDetailMaster
                     Dim dtBankDetail As New DataTable
                     ' The firm bank code and account number checked here are the ones still in row
                     ' 0, before row 0 is overwritten below.
-                    bank = objLDService.validateBankInPayreco(Utils.sUserToken, 1, leFirm.EditValue, ctxtLdCode.Text.Trim, grVwldbankdetails.GetRowCellValue(0, "Firm_Bankcode").ToString.Trim, grVwldbankdetails.GetRowCellValue(0, "Account_no").ToString.Trim, Utils.SoftService)
+                    bank = objLDService.validateBankInPayreco(Utils.sUserToken, 1, leFirm.EditValue, ctxtLdCode.Text.Trim, Convert.ToString(grVwldbankdetails.GetRowCellValue(0, "Firm_Bankcode")).Trim, Convert.ToString(grVwldbankdetails.GetRowCellValue(0, "Account_no")).Trim, Utils.SoftService)
 
                     Dim service As clsValidate = New clsValidate()
                     Dim CheckBank As String = service.GetRecord(bank, Utils.SoftService)
