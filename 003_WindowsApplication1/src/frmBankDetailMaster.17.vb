@@ -52,6 +52,7 @@ Partial Public Class frmBankDetailMaster
         Dim ingcount As Int32 = 0
         ' The IFSC is cleared first so it is looked up again for the MICR now entered. This runs
         ' even when mcLdCode is empty and the handler exits early.
+        Dim lcPrevIFSC As String = Convert.ToString(grVwldbankdetails.GetRowCellValue(0, liBankIFSCCode))
         grVwldbankdetails.SetRowCellValue(0, liBankIFSCCode, "")
         If mcLdCode = "" Then
             Exit Sub
@@ -59,7 +60,7 @@ Partial Public Class frmBankDetailMaster
         Try
 
             If gaCompanyDetails(16) = "IN300118" Then
-                If grVwldbankdetails.GetRowCellValue(0, liBankIFSCCode).ToString.Trim <> "" Then
+                If lcPrevIFSC.Trim <> "" Then
                     If leldBankName.EditValue.ToString.Trim = "ICICI BANK LTD" Then
                         leldbankdefaultmode.Text = "YES"
                         leldbankdefaultmode.EditValue = "YES"
@@ -167,6 +168,7 @@ Partial Public Class frmBankDetailMaster
                             ctxtnsdlBankName.Text = leldBankName.Text
                             ctxtnsdlacno.Text = ctxtldbankacno.Text
                         ElseIf ConstIntLdCode = 7 Then
+                            ctxtnsdlBankName.Text = leldBankName.Text
                             ctxtcdslacno.Text = ctxtldbankacno.Text
                             ctxtnsdlacno.Text = ctxtldbankacno.Text
                         End If
