@@ -150,10 +150,20 @@ Partial Public Class frmBankDetailMaster
                         Me.grvwMFBankDetails.SetRowCellValue(0, "DEFAULTFLAG", 0)
                         Me.grvwMFBankDetails.SetRowCellValue(0, "CASHORDIV", "")
                         If Me.grvwMFBankDetails.GetRowCellValue(0, "DPPLACE").ToString.Trim = "" Then
-                            Me.grvwMFBankDetails.SetRowCellValue(0, "DPPLACE", Me.grvwMFBankDetails.GetRowCellValue(0, "DPPLACE").ToString)
+                            Me.grvwMFBankDetails.SetRowCellValue(0, "DPPLACE", grVwldbankdetails.GetRowCellValue(0, "DPPLACE").ToString)
                         End If
                         Me.grvwMFBankDetails.SetRowCellValue(0, "BANKPOAFLAG", Me.leMFbankpoaflag.Text)
                         Me.grvwMFBankDetails.SetRowCellValue(0, "ACCOUNTTYPECOD", Me.leMFbankactype.Text)
+                        Select Case Me.leMFbankactype.Text
+                            Case "CURRENT A/C"
+                                Me.mnBankAccountType = 1
+                            Case "SAVING A/C"
+                                Me.mnBankAccountType = 2
+                            Case "LOAN"
+                                Me.mnBankAccountType = 3
+                            Case "CASH CREDIT"
+                                Me.mnBankAccountType = 4
+                        End Select
                         Me.grvwMFBankDetails.SetRowCellValue(0, "ACCOUNTTYPEID", Me.mnBankAccountType)
                         Me.grvwMFBankDetails.SetRowCellValue(0, "BANKCLEARINGMODE", Me.leMFbankdefaultmode.Text)
                         Me.grvwMFBankDetails.SetRowCellValue(0, "MAPINID", 1)
