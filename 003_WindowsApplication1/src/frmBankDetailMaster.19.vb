@@ -145,8 +145,8 @@ Partial Public Class frmBankDetailMaster
             ' The setting is compared as the string "True".
             If pubSettings(16) = "True" Then
                 ' Under Option Compare Text this comparison ignores case, so ToUpper does not
-                ' change the result. It reads leldproddesc, not leMFproddesc.
-                If leldproddesc.Text.ToUpper = "Bank DDPI" Then
+                ' change the result. It reads leMFproddesc, this section's product lookup.
+                If leMFproddesc.Text.ToUpper = "Bank DDPI" Then
                     leMFbankdefaultmode.Text = "LIEN ACCOUNT"
                     grvwMFBankDetails.SetRowCellValue(0, "salesflg", leMFbankdefaultmode.Text)
                 End If
