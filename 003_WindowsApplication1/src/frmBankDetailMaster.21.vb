@@ -45,11 +45,12 @@ Partial Public Class frmBankDetailMaster
             Else
                 Dim row As Integer = Me.grVwldbankdetails.FocusedRowHandle
                 ' Option Compare Text makes this test case-insensitive, so "a" counts as "A". An
-                ' account with status A is locked unless filpaccountSt is "1". The user only sees
-                ' a message here, and the row itself is not changed.
+                ' account with status A is locked unless filpaccountSt is "1". The user sees a
+                ' message here, and the row is marked invalid so the edit is not committed.
                 If grVwldbankdetails.GetRowCellValue(row, gridColNames.BankDetails.waccountSt).ToString.Trim = "A" And grVwldbankdetails.GetRowCellValue(row, gridColNames.BankDetails.filpaccountSt).ToString.Trim <> "1" Then
 
                     Dim Choice As DialogResult = XtraMessageBox.Show("Account No Cant be Updated. Kindly Add new Account")
+                    e.Valid = False
                     Exit Sub
                 End If
             End If
