@@ -27,7 +27,7 @@ Partial Public Class frmBankDetailMaster
                         ' The CHM is loaded from the executable's folder. The string passed is the
                         ' topic ID defined inside that help file.
                         Help.ShowHelp(Me, Application.StartupPath & "\CCMS_Help.chm", HelpNavigator.TopicId, "97")
-                    Case "leclientcode"
+                    Case "ctxtclientcode"
                         Help.ShowHelp(Me, Application.StartupPath & "\CCMS_Help.chm", HelpNavigator.TopicId, "98")
                     Case "lestCountry"
 
@@ -96,7 +96,7 @@ Partial Public Class frmBankDetailMaster
                         Help.ShowHelp(Me, Application.StartupPath & "\CCMS_Help.chm", HelpNavigator.TopicId, "123")
                     Case "ctxtcdslIFSCCode"
                         Help.ShowHelp(Me, Application.StartupPath & "\CCMS_Help.chm", HelpNavigator.TopicId, "131")
-                    Case "ctxtMFBankName"
+                    Case "leMFBankName"
                         Help.ShowHelp(Me, Application.StartupPath & "\CCMS_Help.chm", HelpNavigator.TopicId, "106")
                     Case "ctxtMFbrcode"
                         Help.ShowHelp(Me, Application.StartupPath & "\CCMS_Help.chm", HelpNavigator.TopicId, "127")
