@@ -208,7 +208,11 @@ Partial Public Class frmBankDetailMaster
                             End If
                             strUpdateNSDLDetails.Clear()
                         End If
+                    Else
+                        blnSendcdslUpdate = False
+                        blnCheckNSDLDP = False
                     End If
+                    WaitForm.Instance("Connecting and getting data from LD") = False
 
                     ' The summary is shown only when at least one step was chosen. Each later step
                     ' adds its text to the message from earlier steps.
@@ -248,6 +252,9 @@ Partial Public Class frmBankDetailMaster
                     Exit Sub
             End Select
         Catch ex As Exception
+            WaitForm.Instance("Connecting and getting data from LD") = False
+            logWriteLine(ex, Me)
+            XtraMessageBox.Show(ex.Message, gCDSLmsgBoxCaption & Text, MessageBoxButtons.OK)
         End Try
     End Sub
 
