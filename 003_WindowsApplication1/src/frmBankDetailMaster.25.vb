@@ -177,13 +177,13 @@ Partial Public Class frmBankDetailMaster
     ''' instead of leFirm.
     ''' </summary>
     Private Sub grvwMFBankDetails_ValidatingEditor(sender As Object, e As BaseContainerValidateEditorEventArgs) Handles grVwMultifirmDetails.ValidatingEditor
-        If IsDBNull(grVwldbankdetails.GetRowCellValue(grVwldbankdetails.FocusedRowHandle, "LDMTYPE")) Then
-        ElseIf IsDBNull(grVwldbankdetails.GetRowCellValue(grVwldbankdetails.FocusedRowHandle, "LDMACCOUNTNUMBER")) Then
+        If IsDBNull(grvwMFBankDetails.GetRowCellValue(grvwMFBankDetails.FocusedRowHandle, "LDMTYPE")) Then
+        ElseIf IsDBNull(grvwMFBankDetails.GetRowCellValue(grvwMFBankDetails.FocusedRowHandle, "LDMACCOUNTNUMBER")) Then
         Else
-            If grVwldbankdetails.FocusedColumn.FieldName = "LDMACCOUNTNUMBER" Then
+            If grvwMFBankDetails.FocusedColumn.FieldName = "LDMACCOUNTNUMBER" Then
                 Dim daBankDt As New DataTable
                 Dim lcErrormsg As String
-                lcErrormsg = pobjClientMaster.validateBankInPayreco(gConnectionString, 1, grvwMFBankDetails.GetRowCellValue(grVwldbankdetails.FocusedRowHandle, "LDFIRMCODE").ToString.Trim, ctxtLdCode.Text.Trim, grvwMFBankDetails.GetRowCellValue(grVwldbankdetails.FocusedRowHandle, "LDCOD").ToString.Trim, grvwMFBankDetails.GetRowCellValue(grVwldbankdetails.FocusedRowHandle, "LDMACCOUNTNUMBER").ToString.Trim, Nothing)
+                lcErrormsg = pobjClientMaster.validateBankInPayreco(gConnectionString, 1, grvwMFBankDetails.GetRowCellValue(grvwMFBankDetails.FocusedRowHandle, "LDFIRMCODE").ToString.Trim, ctxtLdCode.Text.Trim, grvwMFBankDetails.GetRowCellValue(grvwMFBankDetails.FocusedRowHandle, "LDCOD").ToString.Trim, grvwMFBankDetails.GetRowCellValue(grvwMFBankDetails.FocusedRowHandle, "LDMACCOUNTNUMBER").ToString.Trim, Nothing)
 
                 Dim obj As New clsValidate
                 Dim sql As String = obj.GetRecord(lcErrormsg, 0)
@@ -219,7 +219,7 @@ Partial Public Class frmBankDetailMaster
             ' In gLDForm the mode is set only after row 0 has an IFSC code.
             If grVwldbankdetails.GetRowCellValue(0, "IFSCCODE").ToString.Trim <> "" Then
                 ' Option Compare Text makes these name and format comparisons case-insensitive.
-                If leldBankName.EditValue.ToString.Trim = "D[BANK NAME]" Then
+                If Convert.ToString(leldBankName.EditValue).Trim = "D[BANK NAME]" Then
                     leldbankdefaultmode.Text = "Available"
                     leldbankdefaultmode.EditValue = "Available"
                 ElseIf Not ctxtldbankmicr.Text = "" Then
@@ -234,7 +234,7 @@ Partial Public Class frmBankDetailMaster
 
         If gFormatId(16) = "gLNForm" Then
             ' In gLNForm no IFSC code is needed, and "DILFERENT" also gives "Available".
-            If leldBankName.EditValue.ToString.Trim = "D[BANK NAME]" Or leldBankName.EditValue.ToString.Trim = "DILFERENT" Then
+            If Convert.ToString(leldBankName.EditValue).Trim = "D[BANK NAME]" Or Convert.ToString(leldBankName.EditValue).Trim = "DILFERENT" Then
                 leldbankdefaultmode.Text = "Available"
                 leldbankdefaultmode.EditValue = "Available"
             ElseIf Not ctxtldbankmicr.Text = "" Then
