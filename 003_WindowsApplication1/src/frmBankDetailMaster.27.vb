@@ -34,7 +34,9 @@ Partial Public Class frmBankDetailMaster
                 sender.Properties.ValueMember = "LogicalCode"
                 sender.Properties.DisplayMember = "Description"
                 sender.Properties.ShowFooter = False
-                sender.Properties.PopulateColumns()
+                If sender.Properties.Columns.Count = 0 Then
+                    sender.Properties.PopulateColumns()
+                End If
                 sender.Properties.SearchMode = SearchMode.AutoComplete
 
             End If
