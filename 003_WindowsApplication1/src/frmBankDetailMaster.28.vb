@@ -85,6 +85,8 @@ Partial Public Class frmBankDetailMaster
                     ccmmsgg = ccmobj.CCMInitconnection(tcSqlsource, tcSqluser, tcSqlUsercredential)
                     Dim ccmresult As DataTable = cekycdata.getbankresponce(ccmobj, ccmbankaccountnos, ccmbankifsccode, ClientName, cpanno, ccmbankresponcestatus, True, True, ccmsource256)
 
+                    bverifystatus = False
+                    bnsdlvverifystatus = False
                     If (ccmresult IsNot Nothing) Then
                         ' VerificationStatus is tested first, so if a response carries both
                         ' columns, the status is compared against that column.
@@ -102,7 +104,7 @@ Partial Public Class frmBankDetailMaster
 
                     If bverifystatus = True Then
 
-                        If (ccmresult IsNot Nothing And ccmresult.Rows(0)("VerificationStatus") = ccmverifystatus) AndAlso ccmresult.Rows.Count > 0 Then
+                        If (ccmresult IsNot Nothing AndAlso ccmresult.Rows.Count > 0) AndAlso (ccmresult.Rows(0)("VerificationStatus") = ccmverifystatus) Then
                             ccmmsgg = ccmobj.CCMInitconnection(tcSqlsource, tcSqluser, tcSqlUsercredential)
                             ' The stored record is read again after a successful call, so the grid
                             ' gets the same values the reuse path below would show. Rows(0)
@@ -121,7 +123,6 @@ Partial Public Class frmBankDetailMaster
                                     ddatepennydrop.Text = dsNSDLresult.Rows(0)("pennydropname")
                                 End If
                             End If
-                        End If
                         If (iMode = 5 And (grVwldbankdetails.GetRowCellValue(0, "DefaultBank")).ToString.Trim = "T") Then
                             result = DevExpress.XtraEditors.XtraMessageBox.Show(ccmc193_CB, "ConfirmMessage", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
@@ -134,6 +135,7 @@ Partial Public Class frmBankDetailMaster
                                 ctxtnsdlpannyname.Text = dsNSDLresult.Rows(0)("BenificiaryName")
 
                             End If
+                        End If
                         End If
 
                     ElseIf bnsdlvverifystatus = True Then
@@ -227,6 +229,8 @@ Partial Public Class frmBankDetailMaster
                 ccmmsgg = ccmobj.CCMInitconnection(tcSqlsource, tcSqluser, tcSqlUsercredential)
                 Dim ccmresult As DataTable = cekycdata.getbankresponce(ccmobj, ccmbankaccountnos, ccmbankifsccode, ClientName, cpanno, ccmbankresponcestatus, True, True, ccmsource256)
 
+                bverifystatus = False
+                bnsdlvverifystatus = False
                 If (ccmresult IsNot Nothing) Then
                     If (ccmresult IsNot Nothing AndAlso ccmresult.Rows.Count > 0) And (ccmresult.Columns.Contains("VerificationStatus")) Then
                         bverifystatus = True
@@ -240,7 +244,7 @@ Partial Public Class frmBankDetailMaster
 
                 If bverifystatus = True Then
 
-                    If (ccmresult IsNot Nothing AndAlso ccmresult.Rows.Count > 0) And (ccmresult.Rows(0)("VerificationStatus") = ccmverifystatus) Then
+                    If (ccmresult IsNot Nothing AndAlso ccmresult.Rows.Count > 0) AndAlso (ccmresult.Rows(0)("VerificationStatus") = ccmverifystatus) Then
                         ' The service response fills these fields directly; the stored record is
                         ' not read back as it is in the grid handler.
                         ctxtpennydrop.Text = ccmresult.Rows(0)("datepennydrop")
@@ -262,11 +266,11 @@ Partial Public Class frmBankDetailMaster
                 End If
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show(ccmc19454_common, Contextstr59, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                ' The stored values are copied without DBNull checks, unlike the grid handler's
+                ' Stored values holding DBNull are skipped, as in the grid handler's
                 ' reuse path.
-                ctxtpennydrop.Text = dsNSDLresult.Rows(0)("datepennydrop")
-                ddatepennydrop.Text = dsNSDLresult.Rows(0)("pennydropname")
-                ctxtcdslpennyname.Text = dsNSDLresult.Rows(0)("BenificiaryName")
+                If Not IsDBNull(dsNSDLresult.Rows(0)("datepennydrop")) Then ctxtpennydrop.Text = dsNSDLresult.Rows(0)("datepennydrop")
+                If Not IsDBNull(dsNSDLresult.Rows(0)("pennydropname")) Then ddatepennydrop.Text = dsNSDLresult.Rows(0)("pennydropname")
+                If Not IsDBNull(dsNSDLresult.Rows(0)("BenificiaryName")) Then ctxtcdslpennyname.Text = dsNSDLresult.Rows(0)("BenificiaryName")
 
             End If
         Catch ex As Exception
