@@ -63,6 +63,8 @@ Partial Public Class frmBankDetailMaster
                 ' The connection is set up again right before the bank request.
                 Stat = xFunctions.CCMInitconnection(tcSqlsource, tcSqluser, tcSqlUsercredential)
                 Dim resultNsdl As DataTable = ObjEkycdata.getbankresponce(xFunctions, lcnsdlaccountno, lcnsdlpannybankifsccode, lcClientname, sdlamccode, lcBankStatus, True, True, Companycode)
+                temp = False
+                chkmanulapennydrop = False
 
                 If resultNsdl IsNot Nothing Then
                     ' The service can return one of two shapes: a "status" column, or a
