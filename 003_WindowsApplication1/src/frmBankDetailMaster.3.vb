@@ -62,7 +62,7 @@ Partial Public Class frmBankDetailMaster
 
         Try
 
-            Dim Vide As New FrmCommonBrowse
+            Using Vide As New FrmCommonBrowse
             With Vide
                 .pcBrowFormCap = "Display-" & Me.Text
                 .pcBrowseoption = " "
@@ -89,6 +89,7 @@ Partial Public Class frmBankDetailMaster
             ' off.
             btnTransmitInLD.Enabled = False
             chkTransmittoDP.Enabled = False
+            End Using
         Catch ex As Exception
             ShowErrorMessage(ex, Me)
         End Try
@@ -123,6 +124,8 @@ Partial Public Class frmBankDetailMaster
 
         Catch ex As Exception
             ShowErrorMessage(ex, Nothing)
+        Finally
+            Search.Dispose()
         End Try
 
 
@@ -242,9 +245,10 @@ Partial Public Class frmBankDetailMaster
             DNFillDisplay.Enabled = True
             ' The current account is reloaded with the editors locked.
             CallMainBrow(mcCurrentBankAccNo)
-            WaitForm.Instance("IsLoading", Nothing) = False
         Catch ex As Exception
             ShowErrorMessage(ex, Me)
+        Finally
+            WaitForm.Instance("IsLoading", Nothing) = False
         End Try
     End Sub
 
