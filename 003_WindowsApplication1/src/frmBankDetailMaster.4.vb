@@ -210,7 +210,7 @@ Partial Public Class frmBankDetailMaster
             ElseIf e.KeyCode = Keys.N Then
                 DNFillDisplay.Buttons.DoClick(DNFillDisplay.Buttons.Next)
             ElseIf e.KeyCode = Keys.F10 Then
-                Dim frm As New frmQuickSearch
+                Using frm As New frmQuickSearch
                 frm.SendToBack()
                 frm.mcloption = "frmselectionbankacct" ' For Bank account selection on form
                 frm.MdiParent = Nothing
@@ -226,6 +226,7 @@ Partial Public Class frmBankDetailMaster
                 ' contents.
                 If frm.mcclientcode = "" Then Exit Sub
                 bh_fillgrid(frm.mcclientcode)
+                End Using
             End If
         Catch ex As Exception
             ex.Sending(Me)
