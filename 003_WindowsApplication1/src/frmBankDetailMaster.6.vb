@@ -19,6 +19,7 @@ Partial Public Class frmBankDetailMaster
     ''' screen. Errors are shown to the user, not rethrown.
     ''' </summary>
     Private Sub WriteBankDetailFiles()
+        Dim fs As System.IO.StreamWriter = Nothing
         Try
             Dim text As String = ""
 
@@ -33,7 +34,7 @@ Partial Public Class frmBankDetailMaster
             End If
             ' Encoding.Default is the machine's ANSI code page, so non-ASCII text depends on the
             ' system locale.
-            Dim fs As New System.IO.StreamWriter(text, False, System.Text.Encoding.Default)
+            fs = New System.IO.StreamWriter(text, False, System.Text.Encoding.Default)
 
             Dim rowcnt As Integer
             With grVwldbankdetails
@@ -135,11 +136,11 @@ Partial Public Class frmBankDetailMaster
 
             Dim text1 As String = ""
             strAddFileName = Me.intFileNo & strAddFileTag & strFileDate
-            text1 = strBankFolder & strAddFileName
+            text1 = modGlobal.strAppPath & strBankFolder & strAddFileName
             If (IO.File.Exists(text1)) Then
                 Kill(text1)
             End If
-            fs = New System.IO.StreamWriter(modGlobal.strAppPath & text1, False, System.Text.Encoding.Default)
+            fs = New System.IO.StreamWriter(text1, False, System.Text.Encoding.Default)
 
             strLine = ""
             ' When intCmSoft is 1, the upload file is still created but holds only a blank line.
@@ -204,6 +205,8 @@ Partial Public Class frmBankDetailMaster
 
         Catch ex As Exception
             modGlobal.ShowErrorMessage(ex, Me)
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
 End Class
