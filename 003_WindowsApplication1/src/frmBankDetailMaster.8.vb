@@ -203,7 +203,7 @@ Partial Public Class frmBankDetailMaster
 
                         End If
 
-                        .DataSource = dtCash.DefaultView
+                        .DataSource = If(dtCash IsNot Nothing, dtCash.DefaultView, Nothing)
 
                         .TextEditStyle = TextEditStyles.Standard
                         .ShowPopupShadow = False
@@ -228,7 +228,7 @@ Partial Public Class frmBankDetailMaster
 
                         End If
 
-                        .DataSource = dtCash.DefaultView
+                        .DataSource = If(dtCash IsNot Nothing, dtCash.DefaultView, Nothing)
 
                         .TextEditStyle = TextEditStyles.Standard
                         .ShowPopupShadow = False
