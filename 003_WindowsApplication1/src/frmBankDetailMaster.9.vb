@@ -163,7 +163,7 @@ Partial Public Class frmBankDetailMaster
                 CtxtClientNameasprBank.Text = grVwldbankdetails.GetRowCellValue(0, "clntnamebnk").ToString
                 leldbankstatus.EditValue = grVwldbankdetails.GetRowCellValue(0, "status").ToString.Trim
                 leldbankstatus.Text = grVwldbankdetails.GetRowCellValue(0, "status").ToString.Trim
-                ctxtldmbankupiid.Text = grVwldbankdetails.GetRowCellValue(0, UPIID)
+                ctxtldmbankupiid.Text = grVwldbankdetails.GetRowCellValue(0, UPIID).ToString
                 leOptofUPI.EditValue = grVwldbankdetails.GetRowCellValue(0, "OptedUPI").ToString
                 leOptofUPI.Text = grVwldbankdetails.GetRowCellValue(0, "OptedUPI").ToString
 
@@ -173,8 +173,7 @@ Partial Public Class frmBankDetailMaster
             End If
 
 
-            ' The loop writes into grid row handle i, taken from the DataTable index. This lines
-            ' up only while the view is not sorted, grouped or filtered.
+            ' The loop writes into the grid row handle that the view maps to DataTable index i.
             If CLIENTCONFIGSTATUS = CStr(ClientStatus.ClientConfigured) Then
 
                 For i = 0 To dt.Rows.Count - 1
@@ -199,9 +198,10 @@ Partial Public Class frmBankDetailMaster
                     ' A row with no verification record keeps its verification columns as they
                     ' came from the query.
                     If count.Rows.Count > 0 Then
-                        grVwldbankdetails.SetRowCellValue(i, "No of Verification", count.Rows(0).Item("REFCODE"))
-                        grVwldbankdetails.SetRowCellValue(i, "VDATE", count.Rows(0).Item("vdate"))
-                        grVwldbankdetails.SetRowCellValue(i, "Last Status for Verification", count.Rows(0).Item("vstatus"))
+                        Dim rowHandle As Integer = grVwldbankdetails.GetRowHandle(i)
+                        grVwldbankdetails.SetRowCellValue(rowHandle, "No of Verification", count.Rows(0).Item("REFCODE"))
+                        grVwldbankdetails.SetRowCellValue(rowHandle, "VDATE", count.Rows(0).Item("vdate"))
+                        grVwldbankdetails.SetRowCellValue(rowHandle, "Last Status for Verification", count.Rows(0).Item("vstatus"))
                     End If
                 Next
 
