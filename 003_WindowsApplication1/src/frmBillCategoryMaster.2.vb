@@ -56,9 +56,8 @@ Public Class frmBillCategoryMaster
         End If
     End Sub
     Private Sub frmBillCategoryMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(Keys.Escape) = True Then
-            ' The mode becomes R before the refresh prompt, so answering No still leaves edit mode
-            ' as far as KeyDown is concerned.
+        ' While inserting or updating, the KeyDown handler raises the refresh prompt instead.
+        If e.KeyChar = Chr(Keys.Escape) = True AndAlso Not (mCucat = "I" Or mCucat = "U") Then
             mCucat = "R"
             RaiseEvent frmRefresh()
         End If
@@ -108,9 +107,10 @@ Public Class frmBillCategoryMaster
         WaitForm.Instance.Visible = False
         Exit Sub
 Errhand:
+        WaitForm.Instance.Visible = False
         Dim LnLine As Integer
         If System.Text.RegularExpressions.Regex.IsMatch(Err.GetException.StackTrace, ":line") Then
-            If Val(System.Text.RegularExpressions.Regex.Match(Err.GetException.StackTrace, ":line").Index) > 0 Then LnLine = Err.GetException.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(Err.GetException.StackTrace, ":line").Index + 6)
+            If Val(System.Text.RegularExpressions.Regex.Match(Err.GetException.StackTrace, ":line").Index) > 0 Then Integer.TryParse(System.Text.RegularExpressions.Regex.Match(Err.GetException.StackTrace, ":line (\d+)").Groups(1).Value, LnLine)
         End If
         DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " + Err.Description + vbCrLf + "Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + vbCrLf + "Line No : " & LnLine, "ZENSATRO Error")
 
@@ -165,7 +165,7 @@ Errhand:
 
         Catch ex As Exception
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
-                If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then LnLine = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6)
+                If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then Integer.TryParse(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value, LnLine)
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " + ex.Message + vbCrLf + "Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + vbCrLf + "Line No : " & LnLine, "ZENSATRO Error")
         Finally
@@ -200,7 +200,7 @@ Errhand:
             Exit Sub
         Catch ex As Exception
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
-                If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then LnLine = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6)
+                If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then Integer.TryParse(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value, LnLine)
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " + ex.Message + vbCrLf + "Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + vbCrLf + "Line No : " & LnLine, "ZENSATRO Error")
         Finally
@@ -231,7 +231,7 @@ Errhand:
             Next tn_Toolbar
         Catch ex As Exception
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
-                If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then LnLine = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6)
+                If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then Integer.TryParse(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value, LnLine)
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " + ex.Message + vbCrLf + "Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + vbCrLf + "Line No : " & LnLine, "ZENSATRO Error")
         Finally
@@ -382,6 +382,7 @@ Errhand:
                 End If
             Next tn_Toolbar
             FillDNFillDisplay()
+            FillGrid()
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
@@ -432,7 +433,6 @@ Errhand:
             moLdcommFunc.LD_EnableChange(Me, True)
             ' The code can be edited again only when the pending action is an insert.
             ctxtBillCatCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf ValSave = vbCancel Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
@@ -543,7 +543,7 @@ Errhand:
     Private Sub grConBillCategory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grConBillCategory.Click
         Dim LnRow As Integer
         LnRow = grVwBillCategory.GetFocusedDataSourceRowIndex()
-        If LnRow > 0 Then
+        If LnRow >= 0 Then
             DNFillDisplay.Position = grVwBillCategory.GetFocusedDataSourceRowIndex()
             DisplayRecords(moDataTable.Rows(LnRow).Item(0).ToString)
         End If
