@@ -113,9 +113,10 @@ Public Class frmBillCategoryMaster
             ' The wait form opened in the constructor is closed here, once loading has finished.
             WaitForm.Instance = False
         Catch ex As Exception
+            WaitForm.Instance = False
             If Regex.IsMatch(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    lnLineNo = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    Integer.TryParse(Regex.Match(ex.StackTrace, ":line (\d+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value, lnLineNo)
                 End If
             End If
             Dim result = XtraMessageBox.Show(Me, "Error:" & ex.Message & " in " & System.Reflection.MethodBase.GetCurrentMethod().Name & " at " & lnLineNo, "Error")
@@ -140,8 +141,8 @@ Public Class frmBillCategoryMaster
     '*-------------------------------------------------------------------------------------------------------------------*
     Private Sub frmBillCategoryMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Escape asks whether to discard changes in any mode, and the refresh handler shows that
-        ' confirmation.
-        If e.KeyChar = ChrW(27) Then
+        ' confirmation. While adding or editing, the KeyDown handler raises it instead.
+        If e.KeyChar = ChrW(27) AndAlso Not (pcLeadOption = "Add" Or pcLeadOption = "Edit") Then
             pcLeadOption = "View"
             RaiseEvent evReFresh_ClientClick()
         End If
@@ -215,7 +216,7 @@ Public Class frmBillCategoryMaster
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    lnLineNo = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    Integer.TryParse(Regex.Match(ex.StackTrace, ":line (\d+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value, lnLineNo)
                 End If
             End If
             Dim result = XtraMessageBox.Show(Me, "Error:" & ex.Message & " in " & System.Reflection.MethodBase.GetCurrentMethod().Name & " at " & lnLineNo, "Error")
@@ -259,7 +260,7 @@ Public Class frmBillCategoryMaster
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    lnLineNo = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    Integer.TryParse(Regex.Match(ex.StackTrace, ":line (\d+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value, lnLineNo)
                 End If
             End If
             Dim result = XtraMessageBox.Show(Me, "Error:" & ex.Message & " in " & System.Reflection.MethodBase.GetCurrentMethod().Name & " at " & lnLineNo, "Error")
@@ -305,7 +306,7 @@ Public Class frmBillCategoryMaster
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    lnLineNo = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    Integer.TryParse(Regex.Match(ex.StackTrace, ":line (\d+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value, lnLineNo)
                 End If
             End If
             XtraMessageBox.Show(Me, "Error:" & ex.Message & " in " & System.Reflection.MethodBase.GetCurrentMethod().Name & " at " & lnLineNo, "Error")
@@ -470,7 +471,6 @@ Public Class frmBillCategoryMaster
             ' The code can only be retyped for a new record. When editing, it identifies the
             ' existing category and stays locked.
             ctxtBillCatCode.Enabled = IIf(pcLeadOption = "Add", True, False)
-            pcLeadOption = "Cancel"
         ElseIf lcMessage = Windows.Forms.DialogResult.Cancel Then
             pcLeadOption = "Cancel"
             loCommon.LD_ClearControls(Me)
@@ -587,6 +587,7 @@ Public Class frmBillCategoryMaster
                 End If
             Next
             FillBill_Category()
+            DisplayColumns()
             If ldBillCategory.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 FillControls(ldBillCategory.Rows(0).Item(0).ToString)
@@ -727,9 +728,9 @@ Public Class frmBillCategoryMaster
     Private Sub grConBillCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grConBillCategory.Click
         Dim lnRowNumber As Integer
         lnRowNumber = grVwBillCategory.GetFocusedDataSourceRowIndex()
-        ' A click only reloads the fields for rows after the first; focus changes are handled in
+        ' A click reloads the fields of any data row; focus changes are handled in
         ' grVwBillCategory_FocusedRowChanged.
-        If lnRowNumber > 0 Then
+        If lnRowNumber >= 0 Then
             DNFillDisplay.Position = grVwBillCategory.GetFocusedDataSourceRowIndex()
             FillControls(ldBillCategory.Rows(lnRowNumber).Item(0).ToString)
         End If
