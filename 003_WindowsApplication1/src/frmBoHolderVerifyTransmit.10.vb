@@ -42,7 +42,7 @@ Partial Public Class frmBoHolderVerifyTransmit
             Logger.WriteLog(LogCategory.Debug, "Encrypted QueryString For Executing = " & QueryString)
         End If
         Dim UserDataObj As New clsValidate
-        Dim UserData As String = UserDataObj.GetRecord(QueryString, CInt(gblPARA_ENCRYPT_DECRYPT_FLAG))
+        Dim UserData As String = UserDataObj.GetRecord(QueryString, If(gblPARA_ENCRYPT_DECRYPT_FLAG = "Y", 1, 0))
         ' No row means the name is not an active user holding the BACK OFFICE role. The field is
         ' cleared and refocused, but the Validating event is not cancelled.
         If UserData = "" Then
