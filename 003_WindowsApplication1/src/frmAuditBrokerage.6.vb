@@ -270,9 +270,7 @@ Partial Public Class frmAuditBrokerage
                     cmdExit_Click()
                 End If
             ElseIf e.Control = True Then
-                If e.KeyValue = Keys.Escape Then
-                    Me.Close()
-                ElseIf e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32 Then
+                If e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32 Then
                     ' Focus moves to the button before its handler runs, as it would with a real
                     ' click.
                     cmdExit.Focus()

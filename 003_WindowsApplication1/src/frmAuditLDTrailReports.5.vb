@@ -26,9 +26,7 @@ Partial Public Class frmAuditLDTrailReports
             ' Tested only when the Escape check above did not match, so Ctrl+Escape follows the
             ' answer to the exit prompt.
             ElseIf e.Control = True Then
-                If e.KeyValue = 27 Then
-                    Me.Close()
-                ElseIf e.KeyCode = Keys.E Then 'Ctrl+E
+                If e.KeyCode = Keys.E Then 'Ctrl+E
                     ' Each shortcut focuses its button, then calls its click handler directly with
                     ' this key event's sender and arguments.
                     cmdExit.Focus()
