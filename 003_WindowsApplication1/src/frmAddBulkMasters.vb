@@ -48,9 +48,9 @@ Public Class frmAddBulkMasters
                 Gettrans = clsObject.GetTranscationSp(sqlsp, Nothing)
 
                 ' On a Nothing or empty result the grid is bound to that result, so no earlier rows remain.
+                grConSelect.DataSource = Gettrans
                 If Not Gettrans Is Nothing Then
                     If Gettrans.Rows.Count > 0 Then
-                        grConSelect.DataSource = Gettrans
                         grvwSelect.OptionsBehavior.Editable = True
 
                         Dim col As DevExpress.XtraGrid.Columns.GridColumn
@@ -61,11 +61,7 @@ Public Class frmAddBulkMasters
                         col.ColumnEdit = RepositoryCheckEdit
 
                         clsObject.GridFunctionalityDisplay(grvwSelect)
-                    Else
-                        grConSelect.DataSource = Gettrans
                     End If
-                Else
-                    grConSelect.DataSource = Nothing
                 End If
             Catch ex As Exception
                 clsObject.LDErrMsg(ex, Me)
