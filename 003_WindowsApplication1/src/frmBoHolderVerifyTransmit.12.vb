@@ -61,7 +61,7 @@ Partial Public Class frmBoHolderVerifyTransmit
                 If mnVerify = 2 Or mnVerify = 3 Then
                     strSQL = ""
                     strSQL = "Select Client_Name, DD, MM, YYYY, Country, Verification_Key, DP_id, Citizenship, Gender from BO_verify "
-                    strSQL = strSQL & " WHERE DD = " & nbnfStat & " AND MM = " & nclientType & ""
+                    strSQL = strSQL & " WHERE BO_No = '" & Bono.Replace("'", "''") & "'"
                     strSQL = strSQL & " ORDER BY Action_Date desc"
                     If gv_blnDev = "True" Then
                         gv_strRndKey = CStr(Rnd())
@@ -112,8 +112,8 @@ Partial Public Class frmBoHolderVerifyTransmit
                     End If
                 End If
             End If
-            ' On this path each row keeps its current Client_Verify value, and mncount still moves
-            ' by one.
+            ' On this path each row keeps its current Client_Verify value, and mncount is left as
+            ' it is.
             If blnHasErr = True Then
                 With grVwVerifyClient
                     If nrow >= 0 Then
@@ -122,12 +122,10 @@ Partial Public Class frmBoHolderVerifyTransmit
                             .SetRowCellValue(nrow, "Verified_By", "")
                             ' VerificationKey is reset to 0 whether the tick is set or cleared.
                             .SetRowCellValue(nrow, "VerificationKey", 0)
-                            mncount = mncount - 1
                         Else
                             .SetRowCellValue(nrow, "Client_Verify", 1)
                             .SetRowCellValue(nrow, "Verified_By", "Verified")
                             .SetRowCellValue(nrow, "VerificationKey", 0)
-                            mncount = mncount + 1
                         End If
                         lblText2.Text = " CLIENT(s) selected: " & mncount
                     End If
