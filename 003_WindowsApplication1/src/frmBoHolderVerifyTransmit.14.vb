@@ -9,7 +9,7 @@ Partial Public Class frmBoHolderVerifyTransmit
 
     Private Sub cmdImportClientList_Click(sender As Object, e As EventArgs) Handles cmdImportClientList.Click
         Dim ofdTeamImportList As OpenFileDialog
-        Dim srTeamImport As StreamReader
+        Dim srTeamImport As StreamReader = Nothing
         Dim gv_strFilename, strValue As String
 
         ofdTeamImportList = New OpenFileDialog
@@ -39,6 +39,7 @@ Partial Public Class frmBoHolderVerifyTransmit
                             ' the remaining text. For "A1<tab>MATCH<tab>ok<tab>": n1=3, n2=6 and
                             ' n3=3, giving "A1", "MATCH" and "ok". Each line needs three
                             ' tab-terminated fields.
+                            strValue = Trim(strValue)
                             n1 = InStr(strValue, vbTab)
                             n2 = InStr(strValue.Substring(n1), vbTab)
                             n3 = InStr(strValue.Substring(n1 + n2), vbTab)
@@ -111,6 +112,7 @@ Partial Public Class frmBoHolderVerifyTransmit
             ' This runs even after the Exit Sub on an empty file name, so the dialog is always
             ' disposed.
             ofdTeamImportList.Dispose()
+            If srTeamImport IsNot Nothing Then srTeamImport.Close()
         End Try
     End Sub
 
