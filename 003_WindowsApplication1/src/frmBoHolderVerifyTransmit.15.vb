@@ -74,7 +74,7 @@ Partial Public Class frmBoHolderVerifyTransmit
                 .Add(StringTable.GetText(1864869) & strFundCode)
                 .Add(StringTable.GetText(1864892))
                 .Add(StringTable.GetText(1864939))
-                If strAuthenCode.Trim() = "" Then
+                If strAuthenCode.Trim() <> "" Then
                     If Not strAuthenCode.Trim().Length < 6 Then
                         .Add(StringTable.GetText(1256887) & strAuthenCode.Substring(0, 6))
                     Else
@@ -96,6 +96,8 @@ Partial Public Class frmBoHolderVerifyTransmit
                 objReturn = wfService.callfunction(StringTable.GetText(1865259), objArrayList, strAuthenCode, strAuthenKey, iAuthenCounter(0), 1)
             Catch ex As Exception
                 strError = ex.Message
+                DevExpress.XtraEditors.XtraMessageBox.Show(Me, strError, StringTable.GetText(1127371) & Me.Text, System.Windows.Forms.MessageBoxButtons.OK)
+                Exit Sub
             End Try
 
             Dim intNew As Integer = 0
@@ -162,7 +164,7 @@ Partial Public Class frmBoHolderVerifyTransmit
             Dim strFileBackup As String = strFolderOut & StringTable.GetText(1865388) & strDBFtmp & StringTable.GetText(61106) & strDBFtmp
             Dim strFileNameTmp As String = strDBFtmp & StringTable.GetText(1865405)
             Dim strFileTmp As String = strFolderOut & StringTable.GetText(1865388) & strFileNameTmp
-            System.IO.File.Copy(strFileSend, strFileBackup)
+            System.IO.File.Copy(strFileSend, strFileBackup, True)
             System.IO.File.Copy(strFileSend, strFileTmp, True)
 
             Dim request As System.Net.WebRequest
@@ -178,7 +180,7 @@ Partial Public Class frmBoHolderVerifyTransmit
             Dim strDBFName As String = strDBFtmp
             Dim strDisplayMsg_ As String
             If strCheckError = StringTable.GetText(2193) Then
-                System.IO.File.Copy(strPathFilename_Send, strPathFilename_Send & StringTable.GetText(1865459))
+                System.IO.File.Copy(strPathFilename_Send, strPathFilename_Send & StringTable.GetText(1865459), True)
 
                 SendFPError(strPathFilename_Send)
 
@@ -201,7 +203,7 @@ Partial Public Class frmBoHolderVerifyTransmit
                 FtpDownloadFile(strPathFilename_Ftp, strPathFilename_Send)
                 Dim strSource As String = strFolderOut & StringTable.GetText(61106) & strDBFtmp
                 Dim strDest As String = strPathtmp & StringTable.GetText(61106) & strDBFtmp
-                My.Computer.FileSystem.CopyFile(strSource, strDest)
+                My.Computer.FileSystem.CopyFile(strSource, strDest, True)
             Next
 
             For intUpload As Integer = 0 To arrFileList.Count - 1
@@ -229,7 +231,7 @@ Partial Public Class frmBoHolderVerifyTransmit
             strSQL_fp_information = strSQL_fp_information & StringTable.GetText(1866228)
             strSQL_fp_information = strSQL_fp_information & StringTable.GetText(1866293)
             strSQL_fp_information = strSQL_fp_information & StringTable.GetText(1866306)
-            strSQL_fp_information = strSQL_fp_information & StringTable.GetText(1866321) & strHost.Substring(6, 11) & StringTable.GetText(1866384) & strPort & StringTable.GetText(1866384) & struser & StringTable.GetText(1866384) & strpass & StringTable.GetText(1866397)
+            strSQL_fp_information = strSQL_fp_information & StringTable.GetText(1866321) & New System.Uri(strHost).Host & StringTable.GetText(1866384) & strPort & StringTable.GetText(1866384) & struser & StringTable.GetText(1866384) & strpass & StringTable.GetText(1866397)
             strSQL_fp_information = strSQL_fp_information & StringTable.GetText(1866406)
             strSQL_fp_information = strSQL_fp_information & StringTable.GetText(1866481)
             strSQL_fp_information = strSQL_fp_information & StringTable.GetText(1866498) & strErrorMsg & StringTable.GetText(1866636)
