@@ -22,10 +22,11 @@ Partial Public Class frmBoHolderVerifyTransmit
         If Not File.Exists(AppPath) Then
             Dim dlgResult As DialogResult = XtraMessageBox.Show("Viewer application not found.", Text)
         Else
-            Dim proc As New Process
-            proc.StartInfo.FileName = AppPath
-            proc.StartInfo.Arguments = strfilepath
-            Dim result As Boolean = proc.Start
+            Using proc As New Process
+                proc.StartInfo.FileName = AppPath
+                proc.StartInfo.Arguments = strfilepath
+                Dim result As Boolean = proc.Start
+            End Using
         End If
     End Sub
 
