@@ -170,7 +170,7 @@ Partial Public Class frmBoHolderVerifyTransmit
                     For i As Long = 0 To grVwVerifyClient.RowCount - 1
                         .SetRowCellValue(i, "CTRANSVR", 1)
                         .SetRowCellValue(i, "CREMARK", "Verified unTransmitted")
-                        .SetRowCellValue(i, "dTransmitted", Format(Now, "DD MMM YYYY HH:MM:SS"))
+                        .SetRowCellValue(i, "dTransmitted", Format(Now, "dd MMM yyyy HH:mm:ss"))
                         mncount += 1
                     Next
                     lblText2.Text = "Total Transmit Unverified / Unverified Records " & mncount
@@ -197,6 +197,7 @@ Partial Public Class frmBoHolderVerifyTransmit
             lblText1.Text = ""
             lblText2.Text = ""
             Me.Text = "Client and Transaction Verify"
+            Pnldate.Visible = True
             Me.grConVerifyClient.DataSource = Nothing
             Me.GrConLDBackOffice.DataSource = Nothing
             Me.GrConLDCDSL.DataSource = Nothing
