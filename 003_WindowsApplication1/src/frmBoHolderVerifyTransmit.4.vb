@@ -55,7 +55,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         ' which is also kept in user.RandomKey.
         If user.UserType = "DEL-Maker" Then
             user.RandomKey = Rnd()
-            sSQL = sSQL + " and a.Transfer_Bo_Id = '" & user.RandomKey
+            sSQL = sSQL + " and a.Transfer_Bo_Id = '" & user.RandomKey & "'"
 
             Logger.WriteLog(LogCategory.Change_log, "Verfy View :" + sSQL)
 
@@ -68,7 +68,7 @@ Partial Public Class frmBoHolderVerifyTransmit
 
         ' In DpMode 2 each row may get a verifier name through a separate query per row, so the
         ' cost grows with the row count.
-        If user.DpMode = "2" Then
+        If user.DpMode = "2" AndAlso tblVerifyAll IsNot Nothing Then
             For iIdx As Integer = 0 To tblVerifyAll.Rows.Count - 1
 
                 Dim sVerifierId As String = tblVerifyAll.Rows(iIdx).Item("VERIFIER").ToString
@@ -81,17 +81,17 @@ Partial Public Class frmBoHolderVerifyTransmit
                     sSQL = ""
                     ' A blank verifier turns into 'Auto Active' or 'Auto Delete' depending on
                     ' BO_ACC_STATUS. Any other status passes the raw id through.
-                    sSQL = sSQL & " SELECT CASE WHEN nvl(A.VERIFIER_ID,' ') <> ' '  THEN DP.DP_GET_USER_FULL_NAME(A.VERIFIER_ID) WHEN nvl(A.VERIFIER_ID,' ') = ' ' and A.BO_ACC_STATUS ='ACT' then 'Auto Active'  WHEN nvl(A.VERIFIER_ID,' ') = ' ' and A.BO_ACC_STATUS ='DEL' then 'Auto Delete' ELSE A.VERIFIER_ID END AS VERIFIER  FROM DP_BO_MST A WHERE BO_ID='" & sVerifierId.Trim.Replace("'", "''") & "' UNION ALL SELECT CASE WHEN DE.VERIFIER_ID <> ' ' THEN DP.DP_GET_USER_FULL_NAME(DE.VERIFIER_ID) ELSE DE.VERIFIER_ID END AS VERIFIER  FROM DP_BO_MST DE WHERE BO_ID='" & sPriv.Trim.Replace("'", "''") & "'"
+                    sSQL = sSQL & " SELECT CASE WHEN nvl(A.VERIFIER_ID,' ') <> ' '  THEN DP.DP_GET_USER_FULL_NAME(A.VERIFIER_ID) WHEN nvl(A.VERIFIER_ID,' ') = ' ' and A.BO_ACC_STATUS ='ACT' then 'Auto Active'  WHEN nvl(A.VERIFIER_ID,' ') = ' ' and A.BO_ACC_STATUS ='DEL' then 'Auto Delete' ELSE A.VERIFIER_ID END AS VERIFIER  FROM DP_BO_MST A WHERE BO_ID='" & tblVerifyAll.Rows(iIdx).Item("BO_ID").ToString.Trim.Replace("'", "''") & "' UNION ALL SELECT CASE WHEN DE.VERIFIER_ID <> ' ' THEN DP.DP_GET_USER_FULL_NAME(DE.VERIFIER_ID) ELSE DE.VERIFIER_ID END AS VERIFIER  FROM DP_BO_MST DE WHERE BO_ID='" & tblVerifyAll.Rows(iIdx).Item("BO_ID").ToString.Trim.Replace("'", "''") & "'"
                     If user.UserType = "DEL-Maker" Then
                         user.RandomKey = Rnd()
-                        sSQL = sSQL + " and a.Transfer_Bo_Id = '" & user.RandomKey
+                        sSQL = sSQL.Replace(" UNION ALL", " and a.Transfer_Bo_Id = '" & user.RandomKey & "' UNION ALL")
                         Logger.WriteLog(LogCategory.Change_log, "Verfy View :" + sSQL)
 
                         sSQL = CommonCryptoEngine.EncryptSql(sSQL, "COMPANY_CODE")
                         Logger.WriteLog(LogCategory.Change_log, "Verfy Enc :" + sSQL)
                     End If
                     Dim dt As New clsValidate
-                    Dim sVerifierName As String = dt.GetRecord(sSQL, CInt(user.UserType))
+                    Dim sVerifierName As String = dt.GetRecord(sSQL, If(user.UserType = "DEL-Maker", 1, 0))
 
                     tblVerifyAll.Rows(iIdx).Item("BOX_ACCNT_NAME") = sVerifierName
                 End If
@@ -204,7 +204,7 @@ Partial Public Class frmBoHolderVerifyTransmit
 
         End If
 
-        Dim recordCount1 As String = tblVerifyAll.Rows.Count.ToString()
+        Dim recordCount1 As String = If(tblVerifyAll Is Nothing, "0", tblVerifyAll.Rows.Count.ToString())
         lblText1.Text = "Records Count : " + recordCount1
         lblText2.Text = "Mark Count : " + CStr(0)
         mncount = 0
@@ -214,6 +214,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         cmdExcel.Enabled = True
         cmdExit.Enabled = True
 
+        If tblVerifyAll IsNot Nothing Then
         tblVerifyAll.Columns("BO_ID").Caption = "BO Id"
         tblVerifyAll.Columns("CONV_ACC_NO").Caption = "Old BO ID"
         tblVerifyAll.Columns("CLIENT_NAME").Caption = "CLIENT NAME"
@@ -237,6 +238,7 @@ Partial Public Class frmBoHolderVerifyTransmit
             tblVerifyAll.Columns("COUNTER_ACCNT").Caption = "CP Account"
             tblVerifyAll.Columns("COUNTER_NAME").Caption = "CP Name"
         End If
+        End If
 
         sSQL = ""
         sSQL &= "SELECT A.BO_ID AS BO_ID"
@@ -252,9 +254,9 @@ Partial Public Class frmBoHolderVerifyTransmit
         sSQL &= " FROM DP_BO_MST A"
         sSQL &= " WHERE 1=1 AND A.UPDT_STAT_ID = 5 "
 
-        ' The date filter applies only when both boxes are filled and hold the same text, so both
-        ' bounds use one value. The spaces inside the quotes become part of the compared literal.
-        If ddpfromdt.Text <> "" And ddptodt.Text <> "" And ddpfromdt.Text = ddptodt.Text Then
+        ' The date filter applies only when both boxes are filled, and the two values bound the
+        ' range. The spaces inside the quotes become part of the compared literal.
+        If ddpfromdt.Text <> "" And ddptodt.Text <> "" Then
             sSQL = sSQL + " and a.update_Date >= ' " + ddpfromdt.Text.Replace("'", "''") + " '"
             sSQL = sSQL + " and a.update_Date <= ' " + ddptodt.Text.Replace("'", "''") + " '"
         End If
@@ -265,7 +267,7 @@ Partial Public Class frmBoHolderVerifyTransmit
 
         If user.UserType = "DEL-Maker" Then
             user.RandomKey = Rnd()
-            sSQL = sSQL + " and a.Transfer_Bo_Id = '" & user.RandomKey
+            sSQL = sSQL.Replace(" ORDER BY", " and a.Transfer_Bo_Id = '" & user.RandomKey & "' ORDER BY")
 
             Logger.WriteLog(LogCategory.Change_log, "Verfy View :" + sSQL)
 
@@ -283,11 +285,13 @@ Partial Public Class frmBoHolderVerifyTransmit
 
 
                 GrConLDBackOffice.DataSource = tblVerifyAllEntity.DefaultView
-                ' Grid settings are applied only when rows come back. On an empty or missing
-                ' result this detail grid keeps whatever data source it had before.
+                ' Grid settings are applied only when rows come back. On an empty result this
+                ' detail grid is cleared, and on a missing result it keeps its data source.
                 grdViewSetting(GrVwLDBackOffice)
 
 
+            Else
+                GrConLDBackOffice.DataSource = Nothing
             End If
 
         End If
@@ -309,7 +313,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         sSQL &= " FROM DP_BO_MST A"
         sSQL &= " WHERE 1=1 AND A.UPDT_STAT_ID = 5 "
 
-        If ddpfromdt.Text <> "" And ddptodt.Text <> "" And ddpfromdt.Text = ddptodt.Text Then
+        If ddpfromdt.Text <> "" And ddptodt.Text <> "" Then
             sSQL = sSQL + " and a.update_Date >= ' " + ddpfromdt.Text.Replace("'", "''") + " '"
             sSQL = sSQL + " and a.update_Date <= ' " + ddptodt.Text.Replace("'", "''") + " '"
         End If
@@ -318,7 +322,7 @@ Partial Public Class frmBoHolderVerifyTransmit
 
         If user.UserType = "DEL-Maker" Then
             user.RandomKey = Rnd()
-            sSQL = sSQL + " and a.Transfer_Bo_Id = '" & user.RandomKey
+            sSQL = sSQL.Replace(" ORDER BY", " and a.Transfer_Bo_Id = '" & user.RandomKey & "' ORDER BY")
 
             Logger.WriteLog(LogCategory.Change_log, "Verfy View :" + sSQL)
 
@@ -333,6 +337,8 @@ Partial Public Class frmBoHolderVerifyTransmit
             If tblVerifyAllPersonCorporate.Rows.Count > 0 Then
                 GrConLDCDSL.DataSource = tblVerifyAllPersonCorporate.DefaultView
                 grdViewSetting(GrVwLDCDSL)
+            Else
+                GrConLDCDSL.DataSource = Nothing
             End If
 
         End If
@@ -354,7 +360,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         sSQL &= " FROM DP_BO_MST A"
         sSQL &= " WHERE 1=1 AND A.UPDT_STAT_ID = 5 "
 
-        If ddpfromdt.Text <> "" And ddptodt.Text <> "" And ddpfromdt.Text = ddptodt.Text Then
+        If ddpfromdt.Text <> "" And ddptodt.Text <> "" Then
             sSQL = sSQL + " and a.update_Date >= ' " + ddpfromdt.Text.Replace("'", "''") + " '"
             sSQL = sSQL + " and a.update_Date <= ' " + ddptodt.Text.Replace("'", "''") + " '"
         End If
@@ -365,7 +371,7 @@ Partial Public Class frmBoHolderVerifyTransmit
 
         If user.UserType = "DEL-Maker" Then
             user.RandomKey = Rnd()
-            sSQL = sSQL + " and a.Transfer_Bo_Id = '" & user.RandomKey
+            sSQL = sSQL.Replace(" ORDER BY", " and a.Transfer_Bo_Id = '" & user.RandomKey & "' ORDER BY")
 
             Logger.WriteLog(LogCategory.Change_log, "Verfy View :" + sSQL)
 
@@ -381,6 +387,8 @@ Partial Public Class frmBoHolderVerifyTransmit
                 GrConLDNSDL.DataSource = tblVerifyAllSuppleSoletec.DefaultView
                 grdViewSetting(GrVwLDNSDL)
 
+            Else
+                GrConLDNSDL.DataSource = Nothing
             End If
         End If
 

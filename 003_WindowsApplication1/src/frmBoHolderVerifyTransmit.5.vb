@@ -228,7 +228,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         strSql += ""
         strSql += ""
         strSql += ""
-        If ddpfromdt.Text <> "" And ddptodt.Text <> "" And ddpfromdt.Text = ddptodt.Text Then
+        If ddpfromdt.Text <> "" And ddptodt.Text <> "" Then
             strSql = strSql + "" + Replace(ddpfromdt.Text, "'", "''") + ""
             strSql = strSql + "" + Replace(ddptodt.Text, "'", "''") + ""
         End If
