@@ -58,7 +58,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         Dim strCount As String, strError As String = Nothing
         dtVerifyClient = clsDataAccess.GetDataTable(strSql, BOLM_OFFICE_STR, BOLM_USER_STR, BOLM_PASS_ARR(0), strError, cscNeedEncrypt)
 
-        If bolm_module = "DP" Then
+        If bolm_module = "DP" AndAlso dtVerifyClient IsNot Nothing Then
             For i As Integer = 0 To dtVerifyClient.Rows.Count - 1
                 Dim strHolderId As String = dtVerifyClient.Rows(i)("").ToString()
                 Dim strHolderType As String = dtVerifyClient.Rows(i)("").ToString()
@@ -184,7 +184,7 @@ Partial Public Class frmBoHolderVerifyTransmit
             grConVerifyClient.DataSource = Nothing
         End If
 
-        strCount = dtVerifyClient.Rows.Count.ToString()
+        strCount = If(dtVerifyClient IsNot Nothing, dtVerifyClient.Rows.Count.ToString(), "0")
         lblText1.Text = "Vefiry Record Count : " + strCount
         lblText2.Text = "Transmitted Record Count : " + CStr(0)
 
@@ -194,6 +194,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         cmdExcel.Enabled = True
         cmdExit.Enabled = True
 
+        If dtVerifyClient IsNot Nothing Then
         dtVerifyClient.Columns("pc_boid").Caption = ""
         dtVerifyClient.Columns("pc_clntid").Caption = ""
         dtVerifyClient.Columns("cktype").Caption = ""
@@ -213,6 +214,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         If bolm_module = "DP" Then
             dtVerifyClient.Columns("bd_ctgry_inititor").Caption = ""
             dtVerifyClient.Columns("bd_issur_init").Caption = ""
+        End If
         End If
 
         strSql = ""
