@@ -189,15 +189,16 @@ Partial Public Class frmBoHolderVerifyTransmit
 
         ' For this UBO_TYPE, each row with status 2 gets its BO ID replaced by a value looked up
         ' by client code and status. This takes one query and one round trip per matching row.
-        If VariableClass.UBO_TYPE = TextStore.GetText(2193) Then
+        If VariableClass.UBO_TYPE = TextStore.GetText(2193) AndAlso exchangeDt IsNot Nothing Then
             For i As Integer = 0 To exchangeDt.Rows.Count - 1
                 Dim clientcode As String = exchangeDt.Rows(i).Item(TextStore.GetText(1374463)).ToString
                 Dim f_status As String = exchangeDt.Rows(i).Item(TextStore.GetText(1374546)).ToString
                 Dim bo_id As String = exchangeDt.Rows(i).Item(TextStore.GetText(1538634)).ToString
 
                 ' f_status is a string compared with an integer, so it is converted to a number
-                ' first. An empty or non-numeric status raises an exception here.
-                If f_status = 2 Then
+                ' first. An empty or non-numeric status is skipped here.
+                Dim statusNum As Double
+                If Double.TryParse(f_status, statusNum) AndAlso statusNum = 2 Then
 
                     Dim vastr As String = TextStore.GetText(1818350) + EscapeSql(clientcode.Trim) + TextStore.GetText(1818522) + EscapeSql(f_status.Trim) + TextStore.GetText(1124398)
                     If VariableClass.ServerType = TextStore.GetText(38015) Then
@@ -299,7 +300,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         End If
         ' This count is the number of rows after the BO ID replacement. The replacement never adds
         ' or removes rows.
-        sendClient = exchangeDt.Rows.Count.ToString()
+        sendClient = If(exchangeDt IsNot Nothing, exchangeDt.Rows.Count.ToString(), "0")
 
         lblText1.Text = TextStore.GetText(1836691) + sendClient
 
@@ -316,6 +317,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         cmdExit.Enabled = True
 
         '-----Fetching Data of ExChange------------
+        If exchangeDt IsNot Nothing Then
         exchangeDt.Columns(TextStore.GetText(1374311)).Caption = TextStore.GetText(1374288)
         ' Only display captions change here. Code that looks columns up still uses the field
         ' names.
@@ -333,6 +335,7 @@ Partial Public Class frmBoHolderVerifyTransmit
         exchangeDt.Columns(TextStore.GetText(1813097)).Caption = TextStore.GetText(65469)
         exchangeDt.Columns(TextStore.GetText(1538634)).Caption = TextStore.GetText(1282187)
         exchangeDt.Columns(TextStore.GetText(1813158)).Caption = TextStore.GetText(1556056)
+        End If
 
 
         '-----Fetching Data of Back Office ------------
