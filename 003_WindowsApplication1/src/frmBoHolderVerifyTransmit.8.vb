@@ -742,6 +742,7 @@ Partial Public Class frmBoHolderVerifyTransmit
             ' the right type only because both the For Each and Count() below run inside the same
             ' pass of this loop. Enumerating qryType after the loop has moved on would filter by a
             ' later type.
+            Try
             For iType = 1 To 7
                 qryType = dvGrid.Cast(Of Object)().Where(Function(row) IsTypeRow(row, iType)).Select(Function(row) SelectTypeRow(row))
                 sbType = New System.Text.StringBuilder()
@@ -812,6 +813,15 @@ Partial Public Class frmBoHolderVerifyTransmit
                     End If
                 End If
             Next
+            Finally
+                swFile1.Close()
+                swFile2.Close()
+                swFile3.Close()
+                swFile4.Close()
+                swFile5.Close()
+                swFile6.Close()
+                swFile7.Close()
+            End Try
 
             Dim strDownload As String
             ' The type files are uploaded before this prompt. No or Cancel leaves them on the
@@ -898,6 +908,7 @@ Partial Public Class frmBoHolderVerifyTransmit
                         ' starts no job, is not judged by the previous step's return at the status
                         ' check below.
                         sReturn = ""
+                        alSignParams.Clear()
                         Select Case iStep
                             Case 1
                                 If bType1 Then
@@ -953,6 +964,11 @@ Partial Public Class frmBoHolderVerifyTransmit
                                         alSignParams.Add(My.Resources.Resource.str_FileName + sFileName)
                                         alSignParams.Add(My.Resources.Resource.str_FolderName + CommonFolderName)
                                         sReturn = AppGlobal.RunPrinting(My.Resources.Resource.PRINT_TEXT_SIGN, alSignParams, CONN_STR, CONN_SRC, CONN_DB(0), 1)
+                                        If sReturn <> "" AndAlso sReturn.Substring(0, 2) <> My.Resources.Resource.Ok Then
+                                            Dim resSign As DialogResult
+                                            resSign = XtraMessageBox.Show(sReturn.Substring(2), My.Resources.Resource.str_Confirm + Text, MessageBoxButtons.OK)
+                                            Exit Sub
+                                        End If
                                         ' Sign files go to the share only for users outside the
                                         ' Admin group. Each checked row needs all five prefixed
                                         ' files, and the first failed transfer ends the handler
@@ -973,9 +989,9 @@ Partial Public Class frmBoHolderVerifyTransmit
                                                 End If
                                             Next
                                         End If
-                                        ' This replaces the value returned by the sign job above.
-                                        ' Only this job's return reaches the status check after
-                                        ' the Select.
+                                        ' The sign job's return was checked above, so only this
+                                        ' job's return reaches the status check after the
+                                        ' Select.
                                         sReturn = AppGlobal.RunPrinting(My.Resources.Resource.PRINT_TEXT_TYPE4, alParams, CONN_STR, CONN_SRC, CONN_DB(0), 1)
                                         sSourcePath = CommonFolderName + My.Resources.Resource.str_All_Files
                                         sTargetPath = CommonSharePath + My.Resources.Resource.str_Share_Sub_Folder
@@ -1000,6 +1016,11 @@ Partial Public Class frmBoHolderVerifyTransmit
                                         alSignParams.Add(My.Resources.Resource.str_FileName + sFileName)
                                         alSignParams.Add(My.Resources.Resource.str_FolderName + CommonFolderName)
                                         sReturn = AppGlobal.RunPrinting(My.Resources.Resource.PRINT_TEXT_SIGN, alSignParams, CONN_STR, CONN_SRC, CONN_DB(0), 1)
+                                        If sReturn <> "" AndAlso sReturn.Substring(0, 2) <> My.Resources.Resource.Ok Then
+                                            Dim resSign As DialogResult
+                                            resSign = XtraMessageBox.Show(sReturn.Substring(2), My.Resources.Resource.str_Confirm + Text, MessageBoxButtons.OK)
+                                            Exit Sub
+                                        End If
                                         If UserGroups(16) <> My.Resources.Resource.str_UserGroup_Admin Then
                                             Dim sShacNo As String
                                             Dim iRow As Integer
@@ -1063,13 +1084,8 @@ Partial Public Class frmBoHolderVerifyTransmit
                                                 Kill(sLocalFile)
                                             End If
                                             File.Copy(sSourcePath, sLocalFile)
-                                            ' This append runs before GetFileSize, so the size
-                                            ' checked below already includes it. OpenMode.Output
-                                            ' in the Else branch truncates the file before
-                                            ' writing.
-                                            FileOpen(1, sLocalFile, OpenMode.Append)
-                                            Print(1, My.Resources.Resource.str_File_Terminator)
-                                            FileClose(1)
+                                            ' OpenMode.Output in the Else branch truncates the
+                                            ' file before writing.
                                             lFileSize = CLng(GetFileSize(sLocalFile))
                                             If lFileSize > 0 Then
                                                 FileOpen(1, sLocalFile, OpenMode.Append)
