@@ -59,8 +59,8 @@ Partial Public Class frmBranchActivation
         ElseIf e.KeyChar = Chr(19) Then
             cmdSave.PerformClick()
         ElseIf e.KeyChar = Chr(24) Then
-            ' IsExiting is set before the click. If the exit prompt is declined, it stays True, so
-            ' a later close is no longer cancelled.
+            ' IsExiting is set before the click so the boxes' validation is skipped. cmdExit
+            ' clears it again if the exit prompt is declined.
             IsExiting = True
             cmdExit.PerformClick()
         End If
@@ -122,13 +122,14 @@ Partial Public Class frmBranchActivation
             Call GetFirmDetails()
 
 
-            ' This hides the wait form shown in the constructor. An exception thrown earlier skips
-            ' this line.
+            ' This hides the wait form shown in the constructor. The Catch block hides it when an
+            ' exception is thrown earlier.
             WaitForm.Instance("Loading...", Nothing) = False
 
             ctxtOperatorname.Focus()
 
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             Call generalmodule.CatchOperations(ex, Me)
         End Try
     End Sub
@@ -240,8 +241,8 @@ Partial Public Class frmBranchActivation
                 Else
                     nchkAllowLogin.Checked = False
                 End If
-                ' The text "1" is compared with the number 1 through implicit conversion.
-                If lopropdatatable.Rows(0)("nsubsho").ToString.Trim = 1 Then
+                ' The stored flag is compared as the text "1".
+                If lopropdatatable.Rows(0)("nsubsho").ToString.Trim = "1" Then
                     nchkSubHO.Checked = True
                 Else
                     nchkSubHO.Checked = False
@@ -329,6 +330,8 @@ Partial Public Class frmBranchActivation
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.[Exit], frmMenu.mnubractivation)
             ' IsExiting is already True, so FormClosing lets this close go through.
             Me.Close()
+        Else
+            IsExiting = False
         End If
     End Sub
 End Class

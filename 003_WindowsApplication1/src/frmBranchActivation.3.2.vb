@@ -80,8 +80,8 @@ Partial Public Class frmBranchActivation
                 Else
                     nchkAllowLogin.Checked = False
                 End If
-                ' Only a value of 1 checks Sub-HO. Any other number leaves it unchecked.
-                If moDataTable.Rows(0)("nsubsho") = 1 Then
+                ' Only a value of 1 checks Sub-HO. Any other value, or none, leaves it unchecked.
+                If moDataTable.Rows(0)("nsubsho").ToString.Trim = "1" Then
                     nchkSubHO.Checked = True
                 Else
                     nchkSubHO.Checked = False
