@@ -159,6 +159,7 @@ Partial Public Class frmBranchActivation
             lcSearchString = Split(loFrm.pcSearchRetString, "¥")
             sender.Text = lcSearchString(0).ToString
         End If
+        loFrm.Dispose()
     End Sub
 
     Private Sub getUserPass(ByVal lcusername As String)

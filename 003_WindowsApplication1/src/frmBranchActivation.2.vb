@@ -127,6 +127,7 @@ Partial Public Class frmBranchActivation
             selectdata = Split(searchform.pcSearchRetString, "@")
             sender.Text = selectdata(0).ToString()
         End If
+        searchform.Dispose()
     End Sub
     Private Sub getBranchCodefromServer(ByVal cUserCode As String)
         Dim query As String = ""
