@@ -293,7 +293,7 @@ Partial Public Class frmBranchActivation
                     tbpageProfile.PageVisible = False
                     tbpagebrokerage.PageVisible = False
                     tbpagOther.PageVisible = True
-                    tbpagOther.Text = "Family code Mapping"
+                    tbpagOther.Text = "Relationship Manager code Mapping"
                     grvw = Nothing
                 End If
 
