@@ -74,7 +74,7 @@ Partial Public Class frmBranchActivation
 
             grvwFirmDetail.Dispose()
             grVwBranchActivation.Dispose()
-            grvwFirmDetail.Dispose()
+            grConUserProfile.MainView.Dispose()
             grVwuserbrokerage.Dispose()
 
             GC.Collect()
