@@ -38,7 +38,7 @@ Partial Public Class frmBranchActivation
             ' The name is the prefix, the time text, then the last two characters of a random
             ' number's text. For example, Rnd()*10 = 3.7059 gives "59". Files made in the same
             ' second differ only by those two characters.
-            lccsvfilename = "Subho" & Format(Now, "HHMMSS") & Microsoft.VisualBasic.Right(CStr(Rnd() * 10), 2) & ".csv"
+            lccsvfilename = "Subho" & Format(Now, "HHmmss") & Microsoft.VisualBasic.Right(CStr(Rnd() * 10), 2) & ".csv"
             Dim tw As New StreamWriter(gcLocalOutPutFolder & "\" & lccsvfilename, False, Encoding.Default)
             If grvwOherPermit.RowCount > 0 Then
                 Dim Line As String = ""
@@ -64,7 +64,7 @@ Partial Public Class frmBranchActivation
             lccsvdummybrokerage = ""
             lccsvuserdummyprofile = ""
         Else
-            lccsvfilename = "Subho" & Format(Now, "HHMMSS") & Microsoft.VisualBasic.Right(CStr(Rnd() * 10), 2) & ".csv"
+            lccsvfilename = "Subho" & Format(Now, "HHmmss") & Microsoft.VisualBasic.Right(CStr(Rnd() * 10), 2) & ".csv"
             Dim tw As New StreamWriter(gcLocalOutPutFolder & "\" & lccsvfilename, False, Encoding.Default)
             ' The file written here holds one line per branch: code, name and login flag, each
             ' followed by "|".
@@ -86,7 +86,7 @@ Partial Public Class frmBranchActivation
             End If
             ' The brokerage file has four fields per row, so its "||||" end line has no spare
             ' column, unlike the three-field files.
-            lccsvdummybrokerage = "UserBrok" & Format(Now, "HHMMSS") & Microsoft.VisualBasic.Right(CStr(Rnd() * 10), 2) & ".csv"
+            lccsvdummybrokerage = "UserBrok" & Format(Now, "HHmmss") & Microsoft.VisualBasic.Right(CStr(Rnd() * 10), 2) & ".csv"
             tw = New StreamWriter(gcLocalOutPutFolder & "\" & lccsvdummybrokerage, False, Encoding.Default)
             If grVwuserbrokerage.RowCount > 0 Then
                 Dim Line As String = ""
@@ -104,7 +104,7 @@ Partial Public Class frmBranchActivation
                 tw.WriteLine(Line)
                 tw.Close()
             End If
-            lccsvuserdummyprofile = "UserDummyAssign" & Format(Now, "HHMMSS") & Microsoft.VisualBasic.Right(CStr(Rnd() * 10), 2) & ".csv"
+            lccsvuserdummyprofile = "UserDummyAssign" & Format(Now, "HHmmss") & Microsoft.VisualBasic.Right(CStr(Rnd() * 10), 2) & ".csv"
             tw = New StreamWriter(gcLocalOutPutFolder & "\" & lccsvuserdummyprofile, False, Encoding.Default)
             If grVwuserProfile.RowCount > 0 Then
                 Dim Line As String = ""
@@ -237,6 +237,8 @@ Partial Public Class frmBranchActivation
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            lofrmSearch.Dispose()
         End Try
     End Sub
 #End Region
