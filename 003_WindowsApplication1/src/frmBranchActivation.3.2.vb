@@ -74,7 +74,7 @@ Partial Public Class frmBranchActivation
             moDataTable = LD_DataTable(sqlStr, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
             ' When no row matches, both check boxes keep whatever state they had before the
             ' refresh.
-            If moDataTable.Rows.Count > 0 Then
+            If Not moDataTable Is Nothing AndAlso moDataTable.Rows.Count > 0 Then
                 If moDataTable.Rows(0)("callowccmlogin").ToString() = "Y" Then
                     nchkAllowLogin.Checked = True
                 Else
@@ -338,7 +338,8 @@ Partial Public Class frmBranchActivation
                         moDataTable = LD_DataTable(sqlStr, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
                     End If
                     ' The branch grid columns are code, name and flag, and only the flag is
-                    ' editable.
+                    ' editable. A fallback that returns no table leaves the grid as it was.
+                    If Not moDataTable Is Nothing Then
                     grvw = grVwBranchActivation
                     grConBranchActivation.DataSource = moDataTable.DefaultView
                     grvw.OptionsBehavior.Editable = True
@@ -348,6 +349,7 @@ Partial Public Class frmBranchActivation
                     grvw.Columns(2).ColumnEdit = repoleYorN
                     SetGridFeatures(grVwBranchActivation)
                     grvw = Nothing
+                    End If
                     moDataTableRelationshipOfficer = Nothing
                     llok = False
 
@@ -471,7 +473,8 @@ Partial Public Class frmBranchActivation
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex
             ' On any exception the steps above are skipped. Refresh stays enabled and Save
-            ' keeps its earlier state.
+            ' keeps its earlier state. The wait form is hidden here as well.
+            WaitForm.Instance("Loading...", Nothing) = False
             Call CatchOperations(ex, Me)
         End Try
     End Sub

@@ -59,7 +59,7 @@ Partial Public Class frmBranchActivation
 
                 ' The login and sub-office flags change only when rows come back. With an empty
                 ' result they keep whatever they showed before.
-                If dtCheckStatus.Rows.Count > 0 Then
+                If dtCheckStatus IsNot Nothing AndAlso dtCheckStatus.Rows.Count > 0 Then
                     If dtCheckStatus.Rows(0)("sallowlogin").ToString = "Y" Then
                         nchkAllowLogin.Checked = True
                     Else
@@ -216,7 +216,7 @@ Partial Public Class frmBranchActivation
                             tbpageProfile.PageVisible = False
                             tbpagebrokerage.PageVisible = False
                             tbpagOther.PageVisible = True
-                            tbpagOther.Text = "Permission Set D"
+                            tbpagOther.Text = "Permission Set F"
                         End With
                     End If
                 Else
@@ -230,6 +230,7 @@ Partial Public Class frmBranchActivation
                             resp = objMsgService.getBranchActivation(strClientLevel, 5, StrUser, "", "", 8, "", strSessionKey)
                             dtCheckStatus = getDatatableInfoMsg(resp, strInfoMsg, strClientDisplayErrorYN, arrInfoClient(0), strBuffer, strSessionKey)
                         End If
+                        If dtCheckStatus IsNot Nothing Then
                         With grVwBranchActivation
                             grConBranchActivation.DataSource = dtCheckStatus.DefaultView
                             .OptionsBehavior.Editable = True
@@ -239,6 +240,7 @@ Partial Public Class frmBranchActivation
                             .Columns(2).ColumnEdit = repItemCheckEdit
                             FormatGrid(grVwBranchActivation)
                         End With
+                        End If
                         ' Sub-type 9 fills the brokerage grid. An empty or missing result clears
                         ' the grid instead of leaving old rows.
                         Dim dtTemp As DataTable = Nothing
@@ -295,6 +297,7 @@ Partial Public Class frmBranchActivation
                 strFormMode = "EDIT"
                 WaitForm.Instance("Done", Nothing) = False
             Catch ex As Exception
+                WaitForm.Instance("Done", Nothing) = False
                 ShowErrorMsg(ex, Me)
             End Try
         End If
