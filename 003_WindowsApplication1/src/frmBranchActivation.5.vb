@@ -48,9 +48,8 @@ Partial Public Class frmBranchActivation
         ' that, the brokerage and profile names sent to the service are empty.
         If cboLoginType.Text = "BRANCH A/C MASTER" Or cboLoginType.Text = "BRANCH USER DETAIL" Or cboLoginType.Text = "BRANCH USER PROFILE" Or cboLoginType.Text = "BRANCH FIRM DETAIL" Or cboLoginType.Text = "OTHER PARTY A/C MASTER" Or cboLoginType.Text = "BRANCH USER OTHER PERMISSION DETAIL" Then
 
-            ' The suffix is the last two characters of Rnd()*10 as text. For example, 7.055475
-            ' gives "75", and a whole-number result such as 3 gives "3".
-            strHistoryFileName = "\SaveHistory_" & Format(Now, "dd-MMM-yyyy") & Microsoft.VisualBasic.Right(Rnd() * 10, 2) & ".txt"
+            ' The suffix is a new GUID in compact form, so each history file name is unique.
+            strHistoryFileName = "\SaveHistory_" & Format(Now, "dd-MMM-yyyy") & Guid.NewGuid().ToString("N") & ".txt"
 
             ' Windows accepts "/" as a path separator, so the file lands in a BranchA\c folder
             ' under SharedFilePath. Upload_Final_File gets only SharedFilePath and the bare file
@@ -85,7 +84,7 @@ Partial Public Class frmBranchActivation
             strHistoryFileName3 = ""
 
         Else
-            strHistoryFileName = "\SaveHistory_" & Format(Now, "dd-MMM-yyyy") & Microsoft.VisualBasic.Right(Rnd() * 10, 2) & ".txt"
+            strHistoryFileName = "\SaveHistory_" & Format(Now, "dd-MMM-yyyy") & Guid.NewGuid().ToString("N") & ".txt"
 
             Dim mywriter As New StreamWriter(SharedFilePath & "\BranchA/c" & strHistoryFileName, False, System.Text.Encoding.Default)
             Dim sline As String = ""
@@ -107,7 +106,7 @@ Partial Public Class frmBranchActivation
             End If
 
 
-            strHistoryFileName2 = "\SaveHistory_" & Format(Now, "dd-MMM-yyyy") & Microsoft.VisualBasic.Right(Rnd() * 10, 2) & ".txt"
+            strHistoryFileName2 = "\SaveHistory_" & Format(Now, "dd-MMM-yyyy") & Guid.NewGuid().ToString("N") & ".txt"
 
             mywriter = New StreamWriter(SharedFilePath & "\BranchA/c" & strHistoryFileName2, False, System.Text.Encoding.Default)
             sline = ""
@@ -128,7 +127,7 @@ Partial Public Class frmBranchActivation
                 mywriter.Close()
             End If
 
-            strHistoryFileName3 = "\SaveHistory_" & Format(Now, "dd-MMM-yyyy") & Microsoft.VisualBasic.Right(Rnd() * 10, 2) & ".txt"
+            strHistoryFileName3 = "\SaveHistory_" & Format(Now, "dd-MMM-yyyy") & Guid.NewGuid().ToString("N") & ".txt"
             mywriter = New StreamWriter(SharedFilePath & "\BranchA/c" & strHistoryFileName3, False, System.Text.Encoding.Default)
 
             sline = ""
@@ -281,6 +280,8 @@ Partial Public Class frmBranchActivation
             End If
         Catch ex As Exception
             HandleError(ex, Me)
+        Finally
+            objSearch.Dispose()
         End Try
 
     End Sub
