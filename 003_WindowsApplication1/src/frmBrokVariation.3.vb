@@ -74,6 +74,7 @@ Partial Public Class frmBrokVariation
             If leldfirmname.Text.Trim.ToString = "" Then
                 XtraMessageBox.Show(getMsg("msg_type"), gCommon.AppCaption & Me.Text, MessageBoxButtons.OK)
                 leldfirmname.Focus()
+                e.Cancel = True
                 Exit Sub
             End If
             leExchange.Focus()
@@ -208,6 +209,8 @@ Partial Public Class frmBrokVariation
             End If
         Catch ex As Exception
             handleddlException(ex, Me)
+        Finally
+            cSource.Dispose()
         End Try
     End Sub
     Private Sub ctxtFamilyCodeFrom_Validated(sender As Object, e As System.EventArgs) Handles ctxtFamilyCodeFrom.Validated
@@ -251,7 +254,7 @@ Partial Public Class frmBrokVariation
             Exit Sub
         End If
         Try
-            pcMsg = ObjMasterOther.getBrokerageVariation(gSQLId, 5, "", lebranchcode.Text, leldfirmname.EditValue, ctxtFamilyCodeFrom.Text, "", "", False, False, "", "", gsFindestdate)
+            pcMsg = ObjMasterOther.getBrokerageVariation(gSQLId, 5, "", lebranchcode.Text, leldfirmname.EditValue, ctxtFamilyCodeTo.Text, "", "", False, False, "", "", gsFindestdate)
             Dim dt As DataTable
             dt = getDataTable(pcMsg, gcon, gclsmsg, gNavMsg(0), pcList, gsFindestdate)
             dt = Nothing
