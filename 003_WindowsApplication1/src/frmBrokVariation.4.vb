@@ -175,12 +175,6 @@ Partial Public Class frmBrokVariation
             mcFileStamp = Format(Now(), StringTable.GetString(1914938)) & StringTable.GetString(1926322)
             mcFileName = StringTable.GetString(3688125) & mcFileStamp
             lcname = StringTable.GetString(3688160) & mcFileStamp
-            ' The client file is written and uploaded before the old-code and product checks
-            ' below. Exiting at those checks happens after the upload.
-            If WriteClientFile(mcFileName, lcname) = False Then
-                WaitForm.Instance.Visible = False
-                Exit Sub
-            End If
             Dim pVariationCode As Integer
             If nchkOldBrokCode.CheckState = False Then
                 If leOldBrokCode.Text = "" Then
@@ -207,6 +201,12 @@ Partial Public Class frmBrokVariation
             ' to a number.
             Dim lcMsg As String = XtraMessageBox.Show(StringTable.GetString(1896365), StringTable.GetString(1127371) & Text, MessageBoxButtons.YesNoCancel)
             If lcMsg = System.Windows.Forms.DialogResult.Yes Then
+                ' The client file is written and uploaded only after the old-code and product checks
+                ' and the confirmation above.
+                If WriteClientFile(mcFileName, lcname) = False Then
+                    WaitForm.Instance.Visible = False
+                    Exit Sub
+                End If
                 Dim plDirectory As New ArrayList
                 Dim oldfilecreate = CreateNewFile(gcLocalPath, mcFileName)
                 With plDirectory
@@ -269,7 +269,7 @@ Partial Public Class frmBrokVariation
             Dim dt As DataTable = TryCast(grVwClientList.DataSource, DataView).ToTable()
             ' Rows are cast to Object, so member access on them is late-bound. A row is kept only
             ' when that cell's text is exactly "1".
-            result = dt.Rows.Cast(Of Object)().Where(Function(r) r.Item(1131).ToString() = "1").[Select](Function(r) r).ToArray()
+            result = dt.Rows.Cast(Of Object)().Where(Function(r) r.Item(StringTable.GetString(1213572)).ToString() = "1").[Select](Function(r) r).ToArray()
             ' With no ticked rows the writer is closed here and False returned, so the caller
             ' stops before anything is sent to the service.
             If result.Length = 0 Then
