@@ -42,11 +42,12 @@ Partial Public Class frmBrokVariation
                     Dim filenamepath As String = gBrokerageFolder & "\" & FileDetails.Name
                     ' File.Copy without overwrite throws if the target already exists, so the old
                     ' copy is deleted first.
-                    If IO.File.Exists(filenamepath) Then IO.File.Delete(filenamepath)
-                    ' The copy is taken from the export folder under the chosen file's name, not
-                    ' from pstrPath. If it is missing there, the Catch reports it and the function
-                    ' returns False.
-                    IO.File.Copy(gQuoteofflineexportfolder & "\" & FileDetails.Name, gBrokerageFolder & "\" & FileDetails.Name)
+                    If Not String.Equals(IO.Path.GetFullPath(filenamepath), FileDetails.FullName, StringComparison.OrdinalIgnoreCase) Then
+                        If IO.File.Exists(filenamepath) Then IO.File.Delete(filenamepath)
+                        ' The copy is taken from the chosen file at pstrPath. If it cannot be
+                        ' copied, the Catch reports it and the function returns False.
+                        IO.File.Copy(FileDetails.FullName, filenamepath)
+                    End If
                 End If
             End If
         Catch ex As Exception
