@@ -51,8 +51,8 @@ Partial Public Class frmBrokschemeMaster
             ' Nothing is checked until a firm is selected.
             If leFirm.EditValue.ToString.Trim = "" Then Exit Sub
             irowhandle = grvwldjobbingbrokerage.FocusedRowHandle
-            ' A negative handle is read as the first data row.
-            If irowhandle < 0 Then irowhandle = 0
+            ' Negative handles are not data rows, so they are not validated.
+            If irowhandle < 0 Then Exit Sub
             ' Rows without a sub-broker code are not validated.
             If grvwldjobbingbrokerage.GetRowCellValue(irowhandle, "SUB_BROKER_CD").ToString.Trim <> "" Then
                 If e.PrevFocusedColumn.FieldName = "OLD_SCHEME" Then
@@ -167,6 +167,7 @@ Partial Public Class frmBrokschemeMaster
             Dim transferData As String = grvwextrabrokerage.GetRowCellValue(grvwextrabrokerage.FocusedRowHandle, grvwextrabrokerage.Columns("TRADE_CD")).ToString()
             Dim frm As frmLanbeDexExtracharge = New frmLanbeDexExtracharge(transferData)
             Dim result As System.Windows.Forms.DialogResult = frm.ShowDialog(Me)
+            frm.Dispose()
             frm = Nothing
         End If
     End Sub
