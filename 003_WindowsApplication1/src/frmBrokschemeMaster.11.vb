@@ -79,7 +79,7 @@ Partial Public Class frmBrokschemeMaster
                             'Row Already Exists
                             grvwextrabrokerage.SetRowCellValue(RHandle, "Fromdate", "31/dec/2099")
                         ElseIf Not p__checkproperfromdate(SerialNo, ProdGroup, grvwextrabrokerage, RHandle, CDate("31/dec/2099"), CInt(grvwextrabrokerage.GetRowCellValue(RHandle, "month")), CStr(grvwextrabrokerage.GetRowCellValue(RHandle, "CompanyCode")), "CompanyCode") Then
-                            If Format(grvwextrabrokerage.GetRowCellValue(RHandle, "Fromdate"), "MM/dd/yyyy").ToString < "31/dec/2099" Then
+                            If CDate(grvwextrabrokerage.GetRowCellValue(RHandle, "Fromdate")) < CDate("31/dec/2099") Then
                                 OldValue = grvwextrabrokerage.GetRowCellValue(RHandle, "CompanyCode").ToString
                                 Dim FocusedHandle As Integer = grvwextrabrokerage.FocusedRowHandle
                                 ' AddNewRow moves focus to the new row, so the handle is saved
@@ -156,6 +156,7 @@ Partial Public Class frmBrokschemeMaster
                 Dim uobj As New frmDisplayDelbrok(SerialNo)
                 Dim DR As DialogResult
                 DR = uobj.ShowDialog(Me)
+                uobj.Dispose()
                 uobj = Nothing
             Catch ex As Exception
             End Try
