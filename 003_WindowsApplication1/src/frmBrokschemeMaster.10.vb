@@ -24,6 +24,7 @@ Partial Public Class frmBrokschemeMaster
                 If IsDBNull(grvwldjobbingbrokerage.GetRowCellValue(intpassrowhandle, "TRANS_DT")) Then
                     Dim res As System.Windows.Forms.DialogResult
                     res = XtraMessageBox.Show("Please Enter the Effective Date", "Information")
+                    e.Allow = False
                     Exit Sub
                 End If
                 Dim CompanyStyle As String
@@ -139,6 +140,7 @@ Partial Public Class frmBrokschemeMaster
                 If IsDBNull(grvwextrabrokerage.GetRowCellValue(intpassrowhandle, "TRANS_DT")) Then
                     Dim res As System.Windows.Forms.DialogResult
                     res = XtraMessageBox.Show("Please Enter the Effective Date", "Information")
+                    e.Allow = False
                     Exit Sub
                 End If
                 Dim CompanyStyle As String

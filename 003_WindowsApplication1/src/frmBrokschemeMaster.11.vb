@@ -116,8 +116,8 @@ Partial Public Class frmBrokschemeMaster
     End Sub
 
     ''' <summary>
-    ''' Runs for the delivery brokerage grid, keyed by TargetSlab instead of CompanyCode. It never
-    ''' sets e.Allow, so the row is always left, even after a message.
+    ''' Runs for the delivery brokerage grid, keyed by TargetSlab instead of CompanyCode. An empty
+    ''' from-date keeps the focus on the row.
     ''' </summary>
     Private Sub grvwextrabrokerage_BeforeLeaveRow(sender As Object, e As RowAllowEventArgs) Handles grvwlddeliverybrokerage.BeforeLeaveRow
         Dim RHandle As Integer = grvwlddeliverybrokerage.FocusedRowHandle
@@ -130,6 +130,7 @@ Partial Public Class frmBrokschemeMaster
                 If IsDBNull(grvwlddeliverybrokerage.GetRowCellValue(RHandle, "Fromdate")) Then
                     Dim DispMsg As DialogResult
                     DispMsg = XtraMessageBox.Show("FromDate Should Not Be Empty", "ZENSATRO")
+                    e.Allow = False
                     Exit Sub
                 Else
                     If p__checkproperfromdate(CStr(grvwlddeliverybrokerage.GetRowCellValue(RHandle, "SerialNo")), CStr(grvwlddeliverybrokerage.GetRowCellValue(RHandle, "Productgroup")), grvwlddeliverybrokerage, RHandle, CDate(grvwlddeliverybrokerage.GetRowCellValue(RHandle, "Fromdate")), CInt(grvwlddeliverybrokerage.GetRowCellValue(RHandle, "month")), CStr(grvwlddeliverybrokerage.GetRowCellValue(RHandle, "TargetSlab")), "TargetSlab") Then

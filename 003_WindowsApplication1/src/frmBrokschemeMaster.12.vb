@@ -22,9 +22,9 @@ Partial Public Class frmBrokschemeMaster
             With grvwlddeliverybrokerage
                 If leFirm.EditValue.ToString.Trim <> "" Then
                     lclrowhandle = .FocusedRowHandle
-                    ' A negative handle, such as the new-item row, is treated as the first data
+                    ' A negative handle other than the new-item row is treated as the first data
                     ' row.
-                    If lclrowhandle < 0 Then lclrowhandle = 0
+                    If lclrowhandle < 0 AndAlso lclrowhandle <> GridControl.NewItemRowHandle Then lclrowhandle = 0
                     ' Rows without a scheme number are not validated or copied from.
                     If .GetRowCellValue(lclrowhandle, SchemeNo_fld).ToString.Trim = "" Then Exit Sub
                     ' PrevFocusedColumn is the column just left, so the checks run once the user
@@ -41,7 +41,7 @@ Partial Public Class frmBrokschemeMaster
                                 ' Only rows after the edited one are changed, and rows with a
                                 ' blank scheme number are left alone. On the last row the loop
                                 ' runs zero times.
-                                For lclcheckrowhandle = lclrowhandle + 1 To .RowCount - 1
+                                For lclcheckrowhandle = If(lclrowhandle < 0, .RowCount, lclrowhandle + 1) To .RowCount - 1
 
                                     If .GetRowCellValue(lclcheckrowhandle, SchemeNo_fld).ToString.Trim <> "" Then
                                         grvwlddeliverybrokerage.SetRowCellValue(lclcheckrowhandle, DeliveryScheme_fld, lclscheme)
@@ -79,7 +79,7 @@ Partial Public Class frmBrokschemeMaster
                             ' When this holds, a default row dated 01/JAN/1900 for product type
                             ' ALL is appended. It copies this row's scheme number, firm, delivery
                             ' scheme, up-to level, fixed value and business type.
-                            If Format(.GetRowCellValue(lclrowhandle, EffectiveDate_fld), DATE_FORMAT_WITH_SLASHES).ToString < "01/JAN/1900" Then
+                            If lcldate < New Date(1900, 1, 1) Then
                                 lclcheckrowhandle = .FocusedRowHandle
                                 lclscheme = .GetRowCellValue(lclrowhandle, DeliveryScheme_fld).ToString()
                                 ' AddNewRow moves focus to the new row, so the earlier focused
@@ -122,6 +122,7 @@ Partial Public Class frmBrokschemeMaster
                 If IsDBNull(grvwldturnoverbrokerage.GetRowCellValue(lclrowhandle, EffectiveDate_fld)) Then
                     Dim lclres As DialogResult
                     lclres = XtraMessageBox.Show("Effective Date Can't be Empty.", "Error Occured")
+                    e.Allow = False
                     Exit Sub
                 End If
                 Dim lclschemeno As String
@@ -149,9 +150,10 @@ Partial Public Class frmBrokschemeMaster
             Dim lclproductype As String
 
             lclproductype = grvwldturnoverbrokerage.GetRowCellValue(grvwldturnoverbrokerage.FocusedRowHandle, grvwldturnoverbrokerage.Columns(TurnoverScheme_fld)).ToString()
-            Dim frm As New frmDisplayTurnover(lclproductype)
-            Dim dlgbrok As DialogResult
-            dlgbrok = frm.ShowDialog
+            Using frm As New frmDisplayTurnover(lclproductype)
+                Dim dlgbrok As DialogResult
+                dlgbrok = frm.ShowDialog
+            End Using
         End If
     End Sub
 

@@ -27,8 +27,8 @@ Partial Public Class frmBrokschemeMaster
     End Sub
 
     ''' <summary>
-    ''' This acts only when the date column is focused as the row is left. e.Allow is never changed,
-    ''' so the row can always be left; an empty date only shows a message.
+    ''' This acts only when the date column is focused as the row is left. An empty date shows a
+    ''' message and keeps the focus on the row.
     ''' </summary>
     Private Sub grvwldjobbingbrokerage_BeforeLeaveRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvwldjobbingbrokerage.BeforeLeaveRow
         Dim pirow As Integer
@@ -41,6 +41,7 @@ Partial Public Class frmBrokschemeMaster
 
                 If IsDBNull(grvwldjobbingbrokerage.GetRowCellValue(pirow, "DVALIDUPTO")) Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO -  Brokerage Validation")
+                    e.Allow = False
                     Exit Sub
                 End If
                 pcexchangecode = grvwldjobbingbrokerage.GetRowCellValue(pirow, "CEXCHCODE")
@@ -176,6 +177,7 @@ Partial Public Class frmBrokschemeMaster
 
                 If IsDBNull(grvwextrabrokerage.GetRowCellValue(pirow, "DVALIDUPTO")) Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO -  Brokerage Validation")
+                    e.Allow = False
                     Exit Sub
                 End If
                 pcexchangecode = grvwextrabrokerage.GetRowCellValue(pirow, "CEXCHCODE")
@@ -300,6 +302,7 @@ Partial Public Class frmBrokschemeMaster
 
                 If IsDBNull(grvwlddeliverybrokerage.GetRowCellValue(pirow, "DVALIDUPTO")) Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO -  Brokerage Validation")
+                    e.Allow = False
                     Exit Sub
                 End If
                 pcexchangecode = grvwlddeliverybrokerage.GetRowCellValue(pirow, "CEXCHCODE")

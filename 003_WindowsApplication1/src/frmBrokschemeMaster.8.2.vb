@@ -113,9 +113,8 @@ Partial Public Class frmBrokschemeMaster
         End Try
     End Sub
     ''' <summary>
-    ''' Acts only when the focused column is DVALIDUPTO. e.Allow is never changed, so leaving the
-    ''' row is never blocked. Unlike the column-change handler, this path never adds a follow-on
-    ''' row.
+    ''' Acts only when the focused column is DVALIDUPTO. An empty date keeps the focus on the row.
+    ''' Unlike the column-change handler, this path never adds a follow-on row.
     ''' </summary>
     Private Sub grvwldturnoverbrokerage_BeforeLeaveRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvwldturnoverbrokerage.BeforeLeaveRow
         Dim lcbooktype As String
@@ -128,6 +127,7 @@ Partial Public Class frmBrokschemeMaster
             If grvwldturnoverbrokerage.FocusedColumn.FieldName = "DVALIDUPTO" Then
                 If IsDBNull(grvwldturnoverbrokerage.GetRowCellValue(lnfocusedrow, "DVALIDUPTO")) = True Then
                     XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO -  Brokerage Validation")
+                    e.Allow = False
                     Exit Sub
                 End If
                 lccode = CType(grvwldturnoverbrokerage.GetRowCellValue(lnfocusedrow, "CEXCHCODE"), String)
