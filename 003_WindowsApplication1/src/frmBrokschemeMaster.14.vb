@@ -56,7 +56,7 @@ Partial Public Class frmBrokschemeMaster
             Dim EmailSplit As String() = Split(ResponseString, "|~|", -1, CompareMethod.Text)
             ' The server reply carries its message in the first "|~|" part after a two-character
             ' prefix.
-            If ResponseString.Substring(0, 2) <> "~ˇ~" Then
+            If Not ResponseString.StartsWith("~ˇ~", StringComparison.Ordinal) Then
                 XtraMessageBox.Show(EmailSplit(0).Substring(2), "Info - " + Me.Text, MessageBoxButtons.OK)
             Else
                 Call RefreshData() ' REFRESH DATA IN MYTABLE
@@ -85,7 +85,7 @@ Partial Public Class frmBrokschemeMaster
 
         ' Compares the trimmed text literally, so "0" matches but "0.00" or a blank field does
         ' not.
-        If (ntxtmarginmoneymin.Text.Trim = "0" And ntxtmarginmoneymin.Text.Trim = "0") Then
+        If (ntxtmarginmoneymin.Text.Trim = "0" And ntxtmarginmoneymax.Text.Trim = "0") Then
             ' Only shows a warning; e.Cancel is left unset, so focus can still leave the field.
             If ctxtACOPcharges.Text.Trim = "" Then
                 XtraMessageBox.Show("Please Enter Margin money.", "Error - " + Me.Text)
