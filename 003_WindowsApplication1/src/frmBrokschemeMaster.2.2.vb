@@ -244,7 +244,7 @@ Partial Public Class frmBrokschemeMaster
 
         Try
 
-            If ntxtmarginmoneymin.Text.Trim = "0" And ntxtmarginmoneymin.Text.Trim = "9999" Then
+            If ntxtmarginmoneymin.Text.Trim = "0" And ntxtmarginmoneymax.Text.Trim = "9999" Then
 
                 If ctxtACOPcharges.Text.Trim = "" Then
                     XtraMessageBox.Show("ACOP Charges can not be left blank.", "ZENSATRO - " & Me.Text)
