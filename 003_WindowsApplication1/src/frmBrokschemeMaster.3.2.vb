@@ -34,7 +34,7 @@ Partial Public Class frmBrokschemeMaster
         Dim lcdelfile As String
         Dim lcturnfile As String
         Dim lcextrafile As String
-        Dim writer As StreamWriter
+        Dim writer As StreamWriter = Nothing
         Try
             'Initializing 
             lcjobfile = ""
@@ -179,6 +179,7 @@ Partial Public Class frmBrokschemeMaster
             writer.Close()
             ''End Create file
         Catch ex As Exception
+            If writer IsNot Nothing Then writer.Close()
             CatchOperations(ex, Me)
         End Try
     End Sub
@@ -210,6 +211,7 @@ Partial Public Class frmBrokschemeMaster
         Dim lcbooktype As String
         Dim lncount As Int32
         Dim lnProduct As Int32
+        Dim lbFound As Boolean
         Try
             lcexchangecode = ""
             lcbooktype = ""
@@ -225,15 +227,15 @@ Partial Public Class frmBrokschemeMaster
                     lcexchangecode = logrid.GetRowCellValue(lnsrow, "CEXCHCODE")
                     lcbooktype = logrid.GetRowCellValue(lnsrow, "CBOOKTYPE")
                     lnProduct = logrid.GetRowCellValue(lnsrow, "NPROUCTCODE")
+                    lbFound = False
                     For lnerow As Integer = 0 To logrid.RowCount - 1
                         If Not lnerow = lnsrow Then
                             ' Option Compare Text makes these string comparisons case-insensitive.
                             If logrid.GetRowCellValue(lnerow, "CEXCHCODE") = lcexchangecode And logrid.GetRowCellValue(lnerow, "CBOOKTYPE") = lcbooktype And logrid.GetRowCellValue(lnerow, "NPROUCTCODE") = lnProduct Then
-                                If logrid.GetRowCellValue(lnerow, "DVALIDUPTO") = "31/12/2999" Then
-                                    CheckExchcount = True
+                                If Format(logrid.GetRowCellValue(lnerow, "DVALIDUPTO"), "dd/MM/yyyy") = "31/12/2999" Then
+                                    lbFound = True
                                     ' lncount counts matches across the whole grid, not per row.
-                                    ' Once any row has found its default, the message below is
-                                    ' suppressed.
+                                    ' The message below depends on the result, not on this count.
                                     lncount += 1
                                     Exit For
                                 Else
@@ -249,15 +251,17 @@ Partial Public Class frmBrokschemeMaster
                             End If
                         End If
                     Next
+                    CheckExchcount = lbFound
+                    If Not lbFound Then Exit For
                 End If
             Next
-            If CheckExchcount = False And lncount = 0 Then
+            If CheckExchcount = False Then
                 ' The message names the exchange and book type of the last row examined.
                 XtraMessageBox.Show("Default Date is not set for Exchange " + lcexchangecode + " and Book Type " + lcbooktype + " in " + logrid.Name, "ZENSATRO - LD Brokerage Default Date")
             End If
         Catch ex As Exception
-            ' On an error the value assigned so far is returned, which is True if no row had been
-            ' checked yet.
+            ' On an error the check is treated as failed and False is returned.
+            CheckExchcount = False
             CatchOperations(ex, Nothing)
         End Try
         Return CheckExchcount
