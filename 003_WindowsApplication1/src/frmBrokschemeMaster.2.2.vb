@@ -162,6 +162,8 @@ Partial Public Class frmBrokschemeMaster
 
         Catch excpError As Exception
             CatchOperations(excpError, Me)
+        Finally
+            loCmnBrow.Dispose()
         End Try
 
     End Sub

@@ -138,6 +138,8 @@ Partial Public Class frmBrokschemeMaster
 
         Catch ex As Exception
             Call callErrExit(ex, Me)
+        Finally
+            frmCommonBrowse.Dispose()
         End Try
     End Sub
 #End Region
