@@ -248,9 +248,9 @@ Partial Public Class frmBrokschemeMaster
                 leFirm.Text = dt.Rows(0).Item("CFIRMNUMBER").ToString.Trim
 
                 ctxtSchemeDesc.Text = dt.Rows(0).Item("CSCHEMEDESC").ToString.Trim
-                ctxtACOPcharges.Text = dt.Rows(0).Item("NACOPCHARGES")
-                ntxtmarginmoneymin.Text = dt.Rows(0).Item("NMARGINMONEYMIN")
-                ntxtmarginmoneymax.Text = dt.Rows(0).Item("NMARGINMONEYMAX")
+                ctxtACOPcharges.Text = dt.Rows(0).Item("NACOPCHARGES").ToString
+                ntxtmarginmoneymin.Text = dt.Rows(0).Item("NMARGINMONEYMIN").ToString
+                ntxtmarginmoneymax.Text = dt.Rows(0).Item("NMARGINMONEYMAX").ToString
 
                 ' IsDate is false for a null column, so a missing date clears the editor instead
                 ' of being assigned.
