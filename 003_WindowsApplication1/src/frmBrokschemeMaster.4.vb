@@ -108,7 +108,7 @@ Partial Public Class frmBrokschemeMaster
     Private Sub SaveScheme() Handles Me.ca2a07def930318e14af2647b78d3b665
         Dim getProxyCode As String
         Try
-            If Me.ntxtmarginmoneymin.Text.Trim() = ConstantsList.const38878 And ntxtmarginmoneymin.Text.Trim() = ConstantsList.const3685105 Then
+            If Me.ntxtmarginmoneymin.Text.Trim() = ConstantsList.const38878 And Me.ntxtmarginmoneymax.Text.Trim() = ConstantsList.const3685105 Then
                 If Me.ctxtACOPcharges.Text.Trim() = "" Then
                     Dim objResult As System.Windows.Forms.DialogResult
                     objResult = Xtramessagebox.Show(ConstantsList.const3685114, ConstantsList.const1127371 + Text)
