@@ -68,7 +68,7 @@ Partial Public Class frmBrokschemeMaster
     ''' firm has not changed.
     ''' </summary>
     Private Sub leFirm_Validating(sender As Object, e As CancelEventArgs) Handles leFirm.Validating
-        If leFirm.EditValue.ToString.Trim <> "" Then
+        If Convert.ToString(leFirm.EditValue).Trim <> "" Then
             SetLDFirmRecord(leFirm.EditValue.ToString.Trim, "N")
         End If
     End Sub
@@ -141,11 +141,13 @@ Partial Public Class frmBrokschemeMaster
             ' NPROUCTCODE spelling.
             lcquery = lcquery & " ORDER BY CEXCHCODE,CBOOKTYPE,NPROUCTCODE,DVALIDUPTO"
             ldTbl = ModDataCall.LD_DataTable(lcquery, gcUserId, gcUserPass, gcDataString(0), lcret)
-            ' When no rows come back, the grid's DataSource and layout are left exactly as they
-            ' were before this call.
+            ' When no rows come back, the grid is cleared and its layout is left as it was
+            ' before this call.
             If ldTbl.Rows.Count > 0 Then
                 grconlddeliverybrokerage.DataSource = ldTbl.DefaultView
                 Call setLDGrids("LDDELIVERY")
+            Else
+                grconlddeliverybrokerage.DataSource = Nothing
             End If
 
 
@@ -177,6 +179,8 @@ Partial Public Class frmBrokschemeMaster
             If ldTbl.Rows.Count > 0 Then
                 grconldjobbingbrokerage.DataSource = ldTbl.DefaultView
                 Call setLDGrids("LDJOBBING")
+            Else
+                grconldjobbingbrokerage.DataSource = Nothing
             End If
 
             '-----------LD Extra Charges brokerage---------------
@@ -204,6 +208,8 @@ Partial Public Class frmBrokschemeMaster
             If ldTbl.Rows.Count > 0 Then
                 grconldextrabrokerage.DataSource = ldTbl.DefaultView
                 Call setLDGrids("LDEXTRACHARGE")
+            Else
+                grconldextrabrokerage.DataSource = Nothing
             End If
             ldTbl = Nothing
 
@@ -232,6 +238,8 @@ Partial Public Class frmBrokschemeMaster
             If ldTbl.Rows.Count > 0 Then
                 grconldturnoverbrokerage.DataSource = ldTbl.DefaultView
                 Call setLDGrids("LDTURNOVER")
+            Else
+                grconldturnoverbrokerage.DataSource = Nothing
             End If
 
         Catch ex As Exception
