@@ -16,6 +16,7 @@ Partial Public Class frmBrokschemeMaster
     Dim strOutputExtraFile As String
 
     Private Sub Exporttotextfile()
+        Dim file As System.IO.StreamWriter = Nothing
         Try
             Dim strline As String = ""
             Dim strlineDeliv As String = ""
@@ -31,10 +32,9 @@ Partial Public Class frmBrokschemeMaster
             ' If a grid fails validation, that file and every file after it are skipped. Files
             ' already written stay on disk.
             If Not IsGridViewValid(grvwldjobbingbrokerage) Then Exit Sub
-            Dim file As System.IO.StreamWriter
             ' Passing False overwrites any existing file of the same name instead of appending.
             ' Encoding.Default writes in the system ANSI code page.
-            file = New System.IO.StreamWriter(Pub_Dir & strline, False, System.Text.Encoding.Default)
+            file = New System.IO.StreamWriter(Pub_Dir & strOutputFile, False, System.Text.Encoding.Default)
             With grvwldjobbingbrokerage
                 ' Committing the open cell edit first means the value being typed is included in
                 ' the export.
@@ -76,7 +76,7 @@ Partial Public Class frmBrokschemeMaster
 
             If Not IsGridViewValid(grvwlddeliverybrokerage) Then Exit Sub
 
-            file = New System.IO.StreamWriter(Pub_Dir & strlineDeliv, False, System.Text.Encoding.Default)
+            file = New System.IO.StreamWriter(Pub_Dir & strOutputDelivery, False, System.Text.Encoding.Default)
             With grvwlddeliverybrokerage
                 .CloseEditor()
                 .ValidateEditor()
@@ -112,7 +112,7 @@ Partial Public Class frmBrokschemeMaster
 
             If Not IsGridViewValid(grvwldturnoverbrokerage) Then Exit Sub
 
-            file = New System.IO.StreamWriter(Pub_Dir & strlineTurnover, False, System.Text.Encoding.Default)
+            file = New System.IO.StreamWriter(Pub_Dir & strOutputTurnover, False, System.Text.Encoding.Default)
             With grvwldturnoverbrokerage
                 .CloseEditor()
                 .ValidateEditor()
@@ -146,7 +146,7 @@ Partial Public Class frmBrokschemeMaster
 
             If Not IsGridViewValid(grvwextrabrokerage) Then Exit Sub
 
-            file = New System.IO.StreamWriter(Pub_Dir & strlineExtra, False, System.Text.Encoding.Default)
+            file = New System.IO.StreamWriter(Pub_Dir & strOutputExtraFile, False, System.Text.Encoding.Default)
             With grvwextrabrokerage
                 .CloseEditor()
                 .ValidateEditor()
@@ -180,6 +180,8 @@ Partial Public Class frmBrokschemeMaster
             ' Any failure while writing is reported to the user here. Files finished before the
             ' failure are left in place.
             Functions.Show_Error_Message(ex, Me)
+        Finally
+            If file IsNot Nothing Then file.Dispose()
         End Try
     End Sub
 
