@@ -432,7 +432,7 @@ LDextrabrok:
                 If logrid.GetRowCellValue(i, "CEXCHCODE") = lcexch Then
                     If logrid.GetRowCellValue(i, "CBOOKTYPE") = lcBooktype Then
                         If logrid.GetRowCellValue(i, "NPROUCTCODE") = lnprod Then
-                            If logrid.GetRowCellValue(i, "DVALIDUPTO") = "31/12/2999" Then
+                            If Format(logrid.GetRowCellValue(i, "DVALIDUPTO"), "yyyyMMdd") = "29991231" Then
                                 lcret = True
                             End If
                         End If
@@ -451,10 +451,10 @@ LDextrabrok:
                         If logrid.GetRowCellValue(i, "CBOOKTYPE") = lcBooktype Then
                             If logrid.GetRowCellValue(i, "NPROUCTCODE") = lnprod Then
                                 If logrid.GetRowCellValue(i, lcbrokfield) = lcbrokcode Then
-                                    ' An earlier row whose formatted date is equal to or greater
+                                    ' An earlier row whose date is equal to or greater
                                     ' than ldvalidupto raises the message. A message appears once
                                     ' for each such row, so several conflicts show several boxes.
-                                    If Format(logrid.GetRowCellValue(i, "DVALIDUPTO"), "dd/MM/yyyy") = ldvalidupto Or Format(logrid.GetRowCellValue(i, "DVALIDUPTO"), "dd/MM/yyyy") > ldvalidupto Then
+                                    If CDate(logrid.GetRowCellValue(i, "DVALIDUPTO")).Date >= ldvalidupto Then
                                         XtraMessageBox.Show("Brokerage valid upto date can not smaller than previously assigned date", "ZENSATRO -  Brokerage Validation")
                                         lcret = True
                                     End If
