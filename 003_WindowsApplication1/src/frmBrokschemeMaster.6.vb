@@ -31,6 +31,8 @@ Partial Public Class frmBrokschemeMaster
         Try
             Dim lvActivity As String = ""
             Dim lvOwnbroker As String = ""
+            Dim lvFailActivity As String = ""
+            Dim lvFailOwnbroker As String = ""
             ' Zone_Code is read into an Integer, so it is compared as a number, while the service
             ' and company codes are compared as text.
             Dim lvExbroker As Integer = 0
@@ -53,10 +55,14 @@ Partial Public Class frmBrokschemeMaster
                                     Exit For
                                 Else
                                     ValidateDuplicates = False
+                                    lvFailActivity = lvActivity
+                                    lvFailOwnbroker = lvOwnbroker
 
                                 End If
                             ElseIf ichk = gv1.RowCount - 1 And dupcntr = 0 Then
                                 ValidateDuplicates = False
+                                lvFailActivity = lvActivity
+                                lvFailOwnbroker = lvOwnbroker
                                 Exit For
                             End If
                         End If
@@ -64,16 +70,15 @@ Partial Public Class frmBrokschemeMaster
                 End If
             Next
 
-            ' The message appears only when no active match was counted anywhere. Once dupcntr is
-            ' above zero, no row can raise it.
-            If ValidateDuplicates = False And dupcntr = 0 Then
-                ' The codes named are those of the last row the outer loop examined.
-                DevExpress.XtraEditors.XtraMessageBox.Show("Already mapped Service Code " + lvActivity + " For Owning Entity " + lvOwnbroker + " In Grid " + gv1.Name, "Validation")
+            ' The message appears whenever the result is False.
+            If ValidateDuplicates = False Then
+                ' The codes named are those of the last row that set the result to False.
+                DevExpress.XtraEditors.XtraMessageBox.Show("Already mapped Service Code " + lvFailActivity + " For Owning Entity " + lvFailOwnbroker + " In Grid " + gv1.Name, "Validation")
             End If
 
         Catch ex As Exception
-            ' An exception is shown here, and the function returns whatever value had been set up
-            ' to that point.
+            ' An exception is shown here, and the function returns False.
+            ValidateDuplicates = False
             ShowExceptionMessage(ex, Nothing)
         End Try
     End Function
