@@ -22,6 +22,7 @@ Partial Public Class frmBrokschemeMaster
             pcjobbingbrokcode = grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("CJOBBINGBROKCODE")).ToString
             objfrmdisplayjobbrok = New frmDisplayJobBrok(pcjobbingbrokcode)
             objfrmdisplayjobbrok.ShowDialog(Me)
+            objfrmdisplayjobbrok.Dispose()
             objfrmdisplayjobbrok = Nothing
         End If
     End Sub
@@ -203,6 +204,7 @@ Partial Public Class frmBrokschemeMaster
             pcextracharge = grvwextrabrokerage.GetRowCellValue(grvwextrabrokerage.FocusedRowHandle, grvwextrabrokerage.Columns("CEXTRACHARGESCODE")).ToString
             objfrmdisplayextracharge = New frmLanbeDexExtracharge(pcextracharge)
             objfrmdisplayextracharge.ShowDialog(Me)
+            objfrmdisplayextracharge.Dispose()
             objfrmdisplayextracharge = Nothing
         End If
     End Sub
@@ -331,6 +333,7 @@ Partial Public Class frmBrokschemeMaster
             Try
                 objfrmddelbrok = New frmDisplayDelbrok(pcdeliverybroker)
                 objfrmddelbrok.ShowDialog(Me)
+                objfrmddelbrok.Dispose()
                 objfrmddelbrok = Nothing
             Catch ex As Exception
 

@@ -152,6 +152,7 @@ Partial Public Class frmBrokschemeMaster
             lcak = grvwldturnoverbrokerage.GetRowCellValue(grvwldturnoverbrokerage.FocusedRowHandle, grvwldturnoverbrokerage.Columns.Item("CTURNOVERBROKCODE")).ToString
             Dim frm As New frmDisplayTurnover(lcak)
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
     Private Sub grvwldturnoverbrokerage_FocusedColumnChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grvwldturnoverbrokerage.FocusedColumnChanged
