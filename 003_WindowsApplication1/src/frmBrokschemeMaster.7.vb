@@ -156,12 +156,11 @@ Partial Class frmBrokschemeMaster
                 Me.leFirm.EditValue = dt.Rows(0)(1).ToString.Trim
                 Me.leFirm.Text = dt.Rows(0)(1).ToString.Trim
                 Me.ctxtSchemeDesc.Text = dt.Rows(0)(8).ToString.Trim
-                ' These three columns are assigned without ToString. A DBNull here throws, and the
-                ' Catch logs it. The controls below keep their previous values and the slab grids
-                ' are not reloaded.
-                Me.ctxtACOPcharges.Text = dt.Rows(0)(30)
-                Me.ntxtmarginmoneymin.Text = dt.Rows(0)(55)
-                Me.ntxtmarginmoneymax.Text = dt.Rows(0)(56)
+                ' These three columns are assigned through ToString, so a DBNull shows as empty
+                ' text and the remaining controls and slab grids are still loaded.
+                Me.ctxtACOPcharges.Text = dt.Rows(0)(30).ToString
+                Me.ntxtmarginmoneymin.Text = dt.Rows(0)(55).ToString
+                Me.ntxtmarginmoneymax.Text = dt.Rows(0)(56).ToString
                 ' IsDate screens out DBNull and non-date text, so the picker is cleared instead of
                 ' CDate throwing.
                 If IsDate(dt.Rows(0)(16)) = False Then
