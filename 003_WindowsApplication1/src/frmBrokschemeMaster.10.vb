@@ -111,9 +111,9 @@ Partial Public Class frmBrokschemeMaster
                             Dim intFocusRow As Integer = grvwldjobbingbrokerage.FocusedRowHandle
                             grvwldjobbingbrokerage.AddNewRow()
                             grvwldjobbingbrokerage.UpdateCurrentRow()
-                            ' The committed row is addressed as the last row index, and its cells
-                            ' are filled from the source row.
-                            Dim intNewRow As Integer = grvwldjobbingbrokerage.RowCount - 1
+                            ' The committed row keeps the focus, so it is addressed by the focused
+                            ' handle, and its cells are filled from the source row.
+                            Dim intNewRow As Integer = grvwldjobbingbrokerage.FocusedRowHandle
                             grvwldjobbingbrokerage.FocusedRowHandle = intFocusRow
                             grvwldjobbingbrokerage.SetRowCellValue(intNewRow, "SUB_BROKER_CD", grvwldjobbingbrokerage.GetRowCellValue(irowhandle, "SUB_BROKER_CD"))
                             grvwldjobbingbrokerage.SetRowCellValue(intNewRow, "FIRM_CD", grvwldjobbingbrokerage.GetRowCellValue(irowhandle, "FIRM_CD"))

@@ -86,8 +86,8 @@ Partial Public Class frmBrokschemeMaster
                                 ' first and restored below.
                                 grvwextrabrokerage.AddNewRow()
                                 grvwextrabrokerage.UpdateCurrentRow()
-                                ' The new row is taken to be the last row of the view.
-                                Dim CH_IND1 As Integer = grvwextrabrokerage.RowCount - 1
+                                ' The new row keeps the focus, so its handle is the focused one.
+                                Dim CH_IND1 As Integer = grvwextrabrokerage.FocusedRowHandle
                                 With grvwextrabrokerage
                                     .FocusedRowHandle = FocusedHandle
                                     .SetRowCellValue(CH_IND1, "SerialNo", .GetRowCellValue(RHandle, "SerialNo"))

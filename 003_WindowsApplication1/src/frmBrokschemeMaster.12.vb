@@ -84,11 +84,10 @@ Partial Public Class frmBrokschemeMaster
                                 lclscheme = .GetRowCellValue(lclrowhandle, DeliveryScheme_fld).ToString()
                                 ' AddNewRow moves focus to the new row, so the earlier focused
                                 ' handle is saved and restored below. UpdateCurrentRow commits the
-                                ' row, so RowCount includes it and the new row is taken as the
-                                ' last one.
+                                ' row, which keeps the focus, so the new row is the focused one.
                                 .AddNewRow()
                                 .UpdateCurrentRow()
-                                Dim lclnewrowhandle As Integer = .RowCount - 1
+                                Dim lclnewrowhandle As Integer = .FocusedRowHandle
                                 .FocusedRowHandle = lclcheckrowhandle
                                 .SetRowCellValue(lclnewrowhandle, SchemeNo_fld, .GetRowCellValue(lclrowhandle, SchemeNo_fld))
                                 .SetRowCellValue(lclnewrowhandle, Firm_fld, .GetRowCellValue(lclrowhandle, Firm_fld))

@@ -14,6 +14,7 @@ Partial Public Class frmBrokschemeMaster
     ''' </summary>
     Private Sub grvwldjobbingbrokerage_DoubleClick(sender As Object, e As EventArgs) Handles grvwldjobbingbrokerage.DoubleClick
         If grvwldjobbingbrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
+            If grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("CJOBBINGBROKCODE")) Is Nothing Then Exit Sub
             mbCalledFromClient = True
             mbCalledFrombrokslabverify = False
             pcLDFirmcode = leFirm.EditValue
@@ -136,9 +137,9 @@ Partial Public Class frmBrokschemeMaster
                                     Dim pirow2 As Integer = grvwldjobbingbrokerage.FocusedRowHandle
                                     grvwldjobbingbrokerage.AddNewRow()
                                     ' This commits the new row so it becomes an ordinary data row.
-                                    ' It is then taken to be the last row, at RowCount - 1.
+                                    ' It keeps the focus, so its handle is the focused row handle.
                                     grvwldjobbingbrokerage.UpdateCurrentRow()
-                                    pirowcount = grvwldjobbingbrokerage.RowCount - 1
+                                    pirowcount = grvwldjobbingbrokerage.FocusedRowHandle
                                     grvwldjobbingbrokerage.FocusedRowHandle = pirow2
                                     ' The new row repeats exchange, book type, code, product,
                                     ' description and group from the edited row, with the
@@ -195,6 +196,7 @@ Partial Public Class frmBrokschemeMaster
 
     Private Sub grvwextrabrokerage_DoubleClick(sender As Object, e As EventArgs) Handles grvwextrabrokerage.DoubleClick
         If grvwextrabrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
+            If grvwextrabrokerage.GetRowCellValue(grvwextrabrokerage.FocusedRowHandle, grvwextrabrokerage.Columns("CEXTRACHARGESCODE")) Is Nothing Then Exit Sub
             mbCalledFromClient = True
             mbCalledFrombrokslabverify = False
             ' This takes mcfirmcode, not leFirm.EditValue as the other two detail views do.
@@ -268,7 +270,7 @@ Partial Public Class frmBrokschemeMaster
                                     Dim pirow2 As Integer = grvwextrabrokerage.FocusedRowHandle
                                     grvwextrabrokerage.AddNewRow()
                                     grvwextrabrokerage.UpdateCurrentRow()
-                                    pirowcount = grvwextrabrokerage.RowCount - 1
+                                    pirowcount = grvwextrabrokerage.FocusedRowHandle
                                     With grvwextrabrokerage
                                         .FocusedRowHandle = pirow2
                                         .SetRowCellValue(pirowcount, "CEXCHCODE", .GetRowCellValue(pirow1, "CEXCHCODE"))
@@ -325,6 +327,7 @@ Partial Public Class frmBrokschemeMaster
     ''' </summary>
     Private Sub grvwlddeliverybrokerage_DoubleClick(sender As Object, e As EventArgs) Handles grvwlddeliverybrokerage.DoubleClick
         If grvwlddeliverybrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
+            If grvwlddeliverybrokerage.GetRowCellValue(grvwlddeliverybrokerage.FocusedRowHandle, grvwlddeliverybrokerage.Columns("CDELIVERYBROKCODE")) Is Nothing Then Exit Sub
             pcLDFirmcode = leFirm.EditValue
             mbCalledFromClient = True
             Dim objfrmddelbrok As frmDisplayDelbrok

@@ -80,13 +80,13 @@ Partial Public Class frmBrokschemeMaster
                                 If Format(.GetRowCellValue(lnfocusedrow, "DVALIDUPTO"), "dd/MM/yyyy").ToString < "31/12/2999" Then
                                     Dim iRowHandle As Integer = .FocusedRowHandle
                                     lcsetall = .GetRowCellValue(lnfocusedrow, "CDELIVERYBROKCODE").ToString()
-                                    ' The follow-on row is taken to be the last row handle after
+                                    ' The follow-on row is taken to be the focused row handle after
                                     ' AddNewRow and UpdateCurrentRow. Focus goes back to the
                                     ' edited row before values are copied from it through
                                     ' lnfocusedrow.
                                     .AddNewRow()
                                     .UpdateCurrentRow()
-                                    Dim rowHandle As Integer = .RowCount - 1
+                                    Dim rowHandle As Integer = .FocusedRowHandle
                                     .FocusedRowHandle = iRowHandle
                                     .SetRowCellValue(rowHandle, "CEXCHCODE", .GetRowCellValue(lnfocusedrow, "CEXCHCODE"))
                                     .SetRowCellValue(rowHandle, "CBOOKTYPE", .GetRowCellValue(lnfocusedrow, "CBOOKTYPE"))
@@ -146,6 +146,7 @@ Partial Public Class frmBrokschemeMaster
         ' Only a double-click on the book type cell opens the turnover display, for the turnover
         ' code of the focused row. The firm and caller flags are set before the dialog opens.
         If grvwldturnoverbrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
+            If grvwldturnoverbrokerage.GetRowCellValue(grvwldturnoverbrokerage.FocusedRowHandle, grvwldturnoverbrokerage.Columns.Item("CTURNOVERBROKCODE")) Is Nothing Then Exit Sub
             mbCalledFromClient = True
             mbCalledFrombrokslabverify = False
             pcLDFirmcode = leFirm.EditValue
@@ -206,7 +207,7 @@ Partial Public Class frmBrokschemeMaster
                                 Dim iRowHandle As Integer = grvwldturnoverbrokerage.FocusedRowHandle
                                 grvwldturnoverbrokerage.AddNewRow()
                                 grvwldturnoverbrokerage.UpdateCurrentRow()
-                                Dim rowHandle As Integer = grvwldturnoverbrokerage.RowCount - 1
+                                Dim rowHandle As Integer = grvwldturnoverbrokerage.FocusedRowHandle
                                 With grvwldturnoverbrokerage
                                     .FocusedRowHandle = iRowHandle
                                     .SetRowCellValue(rowHandle, "CEXCHCODE", .GetRowCellValue(lnfocusedrow, "CEXCHCODE"))
