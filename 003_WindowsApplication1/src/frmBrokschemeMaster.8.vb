@@ -112,7 +112,7 @@ Partial Public Class frmBrokschemeMaster
                 strallfirmnumber = objclsLdmasterdetails.getALLFirmnumber(glCompCode, 4, CurrentYear)
                 Dim dtFirmnumber As DataTable = ToDataTable(strallfirmnumber, clientElement, gEnterPrise, gSeparator(0), strMsg, CurrentYear)
                 sender.properties.datasource = dtFirmnumber.DefaultView()
-                sender.properties.AutoSearchColumnIndex = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
+                sender.properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
                 sender.Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
                 sender.properties.bestfitmode = False
                 sender.properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("firm_name", 20, "Name"))
@@ -173,11 +173,12 @@ Partial Public Class frmBrokschemeMaster
             stsale = objMasterNew.getBrokerageschemeMaster(glCompCode, 2, "", phclntid, accclient, "deliery", CurrentYear) ' Get  Scheme Details for Delivery
             dtsale = ToDataTable(stsale, clientElement, gEnterPrise, gSeparator(0), strMsg, CurrentYear)
 
-            ' A grid is rebound only when rows come back. An empty result leaves the previous
-            ' firm's rows in that grid.
+            ' A grid is rebound only when rows come back. An empty result clears that grid.
             If dtsale.Rows.Count > 0 Then
                 grconlddeliverybrokerage.DataSource = dtsale.DefaultView
                 FormatGrid("deleiverybrokerage")
+            Else
+                grconlddeliverybrokerage.DataSource = Nothing
             End If
 
 
@@ -189,12 +190,16 @@ Partial Public Class frmBrokschemeMaster
             If dtsale.Rows.Count > 0 Then
                 grconldjobbingbrokerage.DataSource = dtsale.DefaultView
                 FormatGrid("jobbingbrokerage")
+            Else
+                grconldjobbingbrokerage.DataSource = Nothing
             End If
             stsale = objMasterNew.getBrokerageschemeMaster(glCompCode, 2, "", phclntid, accclient, "extra", CurrentYear)        'Get Scheme Details for extra
             dtsale = ToDataTable(stsale, clientElement, gEnterPrise, gSeparator(0), strMsg, CurrentYear)
             If dtsale.Rows.Count > 0 Then
                 grconldextrabrokerage.DataSource = dtsale.DefaultView
                 FormatGrid("extrabrokerage")
+            Else
+                grconldextrabrokerage.DataSource = Nothing
             End If
 
             dtsale = Nothing
@@ -203,6 +208,8 @@ Partial Public Class frmBrokschemeMaster
             If dtsale.Rows.Count > 0 Then
                 grconldturnoverbrokerage.DataSource = dtsale.DefaultView
                 FormatGrid("turnoverbrokerage")
+            Else
+                grconldturnoverbrokerage.DataSource = Nothing
             End If
         Catch ex As Exception
 
