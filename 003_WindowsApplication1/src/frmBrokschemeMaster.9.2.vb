@@ -142,7 +142,7 @@ Partial Public Class frmBrokschemeMaster
 
         'Check if Margin money=0, then ACOP charges not to be left blank or <>0
 
-        If ntxtmarginmoneymin.Text.Trim = "0" And ntxtmarginmoneymin.Text.Trim = "9999" Then
+        If ntxtmarginmoneymin.Text.Trim = "0" And ntxtmarginmoneymax.Text.Trim = "9999" Then
             If ctxtACOPcharges.Text.Trim = "" Then
                 XtraMessageBox.Show("ACOP Charges can not be left blank.", "ZENSATRO- " & Text)
                 Exit Sub
