@@ -280,6 +280,7 @@ Partial Public Class frmBrokschemeMaster
             Dim JobDetails As frmDisplayJobBrok = New frmDisplayJobBrok(lcjobcode)
             ' The dialog is modal and owned by this form. Its result is not used.
             Dim result As DialogResult = JobDetails.ShowDialog(Me)
+            JobDetails.Dispose()
             JobDetails = Nothing
         End If
     End Sub
