@@ -698,11 +698,11 @@ Partial Public Class frmBrokschemeMaster
         Me.ddpEndDate.Properties.AutoHeight = False
         Me.ddpEndDate.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.ddpEndDate.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.ddpEndDate.Properties.DisplayFormat.FormatString = "DD-MMM-YYYY"
+        Me.ddpEndDate.Properties.DisplayFormat.FormatString = "dd-MMM-yyyy"
         Me.ddpEndDate.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.ddpEndDate.Properties.EditFormat.FormatString = "DD-MMM-YYYY"
+        Me.ddpEndDate.Properties.EditFormat.FormatString = "dd-MMM-yyyy"
         Me.ddpEndDate.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.ddpEndDate.Properties.Mask.EditMask = "DD-MMM-YYYY"
+        Me.ddpEndDate.Properties.Mask.EditMask = "dd-MMM-yyyy"
         Me.ddpEndDate.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTimeAdvancingCaret
         Me.ddpEndDate.Size = New System.Drawing.Size(100, 22)
         Me.ddpEndDate.TabIndex = 330
@@ -742,11 +742,11 @@ Partial Public Class frmBrokschemeMaster
         Me.ddpStartDate.Properties.AutoHeight = False
         Me.ddpStartDate.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.ddpStartDate.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.ddpStartDate.Properties.DisplayFormat.FormatString = "DD-MMM-YYYY"
+        Me.ddpStartDate.Properties.DisplayFormat.FormatString = "dd-MMM-yyyy"
         Me.ddpStartDate.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.ddpStartDate.Properties.EditFormat.FormatString = "DD-MMM-YYYY"
+        Me.ddpStartDate.Properties.EditFormat.FormatString = "dd-MMM-yyyy"
         Me.ddpStartDate.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.ddpStartDate.Properties.Mask.EditMask = "DD-MMM-YYYY"
+        Me.ddpStartDate.Properties.Mask.EditMask = "dd-MMM-yyyy"
         Me.ddpStartDate.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTimeAdvancingCaret
         Me.ddpStartDate.Size = New System.Drawing.Size(116, 20)
         Me.ddpStartDate.TabIndex = 327
@@ -768,9 +768,9 @@ Partial Public Class frmBrokschemeMaster
         Me.LabelControl5.Appearance.Options.UseFont = True
         Me.LabelControl5.Location = New System.Drawing.Point(7, 32)
         Me.LabelControl5.Name = "LabelControl5"
-        Me.LabelControl5.Size = New System.Drawing.Size(70, 14)
+        Me.LabelControl5.Size = New System.Drawing.Size(72, 14)
         Me.LabelControl5.TabIndex = 326
-        Me.LabelControl5.Text = "ACOP Charge"
+        Me.LabelControl5.Text = "MarginMoney"
         '
         'ctxtACOPcharges
         '
@@ -790,9 +790,9 @@ Partial Public Class frmBrokschemeMaster
         Me.LabelControl4.Appearance.Options.UseFont = True
         Me.LabelControl4.Location = New System.Drawing.Point(342, 36)
         Me.LabelControl4.Name = "LabelControl4"
-        Me.LabelControl4.Size = New System.Drawing.Size(72, 14)
+        Me.LabelControl4.Size = New System.Drawing.Size(70, 14)
         Me.LabelControl4.TabIndex = 325
-        Me.LabelControl4.Text = "MarginMoney"
+        Me.LabelControl4.Text = "ACOP Charge"
         '
         'ctxtSchemeDesc
         '
