@@ -168,7 +168,7 @@ Partial Public Class frmBulkSubBrokerage
                     .Add("sCBRBrokeragePerc2=" & ctxtldsubcode3.Text)
                     .Add("sJbBrok3=" & ntxtjobbing3.Text)
                     .Add("sCBRMaxBrok3=" & ctxtvolbrokerage3.Text)
-                    .Add("sJbBrok3IsPercentage=" & lejobbing1per.EditValue)
+                    .Add("sJbBrok3IsPercentage=" & lejobbing3per.EditValue)
                     .Add("sCBRBrokeragePerc3=" & ctxtldsubcode4.Text)
 
                     .Add("sJbBrok4=" & ntxtjobbing4.Text)
