@@ -34,6 +34,7 @@ Partial Public Class frmBulkSubBrokerage
     Private Sub nchkSelectAllExch_CheckedChanged(sender As Object, e As EventArgs) Handles nchkSelectAllExch.CheckStateChanged
         Try
             If grVwExchange.RowCount = 0 Then
+                If nchkSelectAllExch.CheckState = CheckState.Unchecked Then Exit Sub
                 Dim dr As DialogResult
                 dr = XtraMessageBox.Show(My.Resources.Resource.no_rec_found, Resources.Resource.dealo & Text, MessageBoxButtons.OK)
                 nchkSelectAllExch.Checked = False
@@ -58,6 +59,7 @@ Partial Public Class frmBulkSubBrokerage
     Private Sub nchkSelectAllClient_CheckedChanged(sender As Object, e As EventArgs) Handles nchkSelectAllClient.CheckStateChanged
         Try
             If grVwClientList.RowCount = 0 Then
+                If nchkSelectAllClient.CheckState = CheckState.Unchecked Then Exit Sub
                 Dim dr As DialogResult
                 dr = XtraMessageBox.Show(My.Resources.Resource.no_rec_found, Resources.Resource.dealo & Text, MessageBoxButtons.OK)
                 nchkSelectAllClient.Checked = False
@@ -196,6 +198,7 @@ Partial Public Class frmBulkSubBrokerage
             End If
             WaitForm.Instance(Resources.Resource.norecfound, Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance(Resources.Resource.norecfound, Nothing) = False
             ErrorMsg(ex, Me)
         End Try
 
