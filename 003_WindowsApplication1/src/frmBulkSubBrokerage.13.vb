@@ -108,7 +108,7 @@ Partial Public Class frmBulkSubBrokerage
 
                     .Add("PARTICULAR")
                     .Add("DRAMT")
-                    .Add("CRAMT" & strFileName)
+                    .Add("CRAMT")
                     .Add("FYEAR")
                     .Add("" & FinYear)
                 End With
