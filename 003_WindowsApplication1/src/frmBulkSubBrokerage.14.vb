@@ -143,6 +143,7 @@ Partial Public Class frmBulkSubBrokerage
                 .CheckFileExists = False
                 .CheckPathExists = True
                 Dim M_cfDlgResult As DialogResult = .ShowDialog()
+                If M_cfDlgResult <> DialogResult.OK Then Exit Sub
             End With
 
             ' FileName was preset to the sample name, so it is empty only when the dialog leaves
@@ -258,8 +259,8 @@ jother_validation:
     End Sub
 
     Private Sub ctxtvolbrokerage_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtvolbrokerage1.KeyDown, ctxtvolbrokerage2.KeyDown, ctxtvolbrokerage3.KeyDown, ctxtvolbrokerage4.KeyDown
+        Dim pchk_brok As frmCommonSearch = Nothing
         Try
-            Dim pchk_brok As New frmCommonSearch
             Dim pctmp_val As String = ""
             Dim strRetAry() As String
             Dim strAES As String = ""
@@ -293,6 +294,7 @@ jother_validation:
                     strAES = strAESArray(0)
                 End If
 
+                pchk_brok = New frmCommonSearch
                 With pchk_brok
                     pcSearchResult = ""
                     .pcSearchFormCap = gnc("3702771")
@@ -317,6 +319,8 @@ jother_validation:
             End If
         Catch ex As Exception
             Call errHandle(ex, Nothing)
+        Finally
+            If pchk_brok IsNot Nothing Then pchk_brok.Dispose()
         End Try
     End Sub
 
