@@ -27,14 +27,16 @@ Partial Public Class frmBulkSubBrokerage
             Dim dcm As String = ctxtldcashsegment.Text
             Dim dcm1 As String = ""
             Dim dvcm As Boolean = Status(tbalm, dcm, dcm1, "")
-            ' The warning fires only when none of the four flags is set; any one set keeps the
-            ' cash-segment entry.
-            If Not isClientCodeModified And Not isSlbmTradeModified And Not isGSchemeModified And Not isObSchemeModified Then
+            ' The warning fires only when the status lookup fails and none of the four flags is set;
+            ' any one set keeps the cash-segment entry.
+            If Not dvcm And Not isClientCodeModified And Not isSlbmTradeModified And Not isGSchemeModified And Not isObSchemeModified Then
                 Dim numres As DialogResult = XtraMessageBox.Show(txt_events_not_allowed_from_deactive_party, cxt_Msg_header_alert)
                 ctxtldcashsegment.Text = ""
                 ctxtldcashsegment.Focus()
             End If
         Catch ex As Exception
+            XtraMessageBox.Show(ex.Message, cxt_Msg_header_alert)
+            e.Cancel = True
         End Try
     End Sub
 
