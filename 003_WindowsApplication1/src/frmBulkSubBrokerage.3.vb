@@ -149,12 +149,14 @@ Partial Public Class frmBulkSubBrokerage
 
                 If e.KeyValue = Asc("X") Or e.KeyValue = Asc("x") Then
                     ' The exit button's handler runs first, then the process trim, collection,
-                    ' dispose and close.
+                    ' close, and dispose once closing is allowed.
                     cmdexit.PerformClick()
                     SetWorkingSet()
                     GC.Collect()
-                    Dispose(True)
                     Me.Close()
+                    If cd2416e0005970f9a86f29d0b15b03d66 = True Then
+                        Dispose(True)
+                    End If
                     Exit Sub
                 End If
 
