@@ -13,12 +13,13 @@ Partial Public Class frmBulkSubBrokerage
     ''' whichever box raised F2.
     ''' </summary>
     Private Sub ctxtFamilyCodeFrom_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtFamilyCodeTo.KeyDown, ctxtFamilyCodeFrom.KeyDown
+        Dim search As frmCommonSearch = Nothing
         Try
             '*********************************************************************************************
             '*  Purpose: Search Family code for entry
             '*********************************************************************************************
             GC.Collect()
-            Dim search As New frmCommonSearch
+            search = New frmCommonSearch
             Dim wsplit As String = ""
             Dim swrdar() As String
             Dim strsql1 As String = ""
@@ -78,6 +79,8 @@ Partial Public Class frmBulkSubBrokerage
             End If
         Catch ex As Exception
             ProcessErr(ex, Me)
+        Finally
+            If search IsNot Nothing Then search.Dispose()
         End Try
     End Sub
 
@@ -136,7 +139,7 @@ Partial Public Class frmBulkSubBrokerage
         Try
             strsq2 = ""
             strsq2 = strsq2 & "SELECT sub_code FROM BROKERTABLE "
-            strsq2 = strsq2 & " WHERE SUB_NAME IN (SELECT MAX(SUB_NAME) FROM BROKERTABLE WHERE FAMILY_CODE='" & ctxtFamilyCodeFrom.Text.Replace("'", "''") & "' AND BRANCH_CD='" & ccboBranch.Text.Replace("'", "''") & "' AND FIRMNAME='" & Me.leldfirmname.EditValue.ToString().Trim().Replace("'", "''") & "')"
+            strsq2 = strsq2 & " WHERE SUB_NAME IN (SELECT MAX(SUB_NAME) FROM BROKERTABLE WHERE FAMILY_CODE='" & ctxtFamilyCodeTo.Text.Replace("'", "''") & "' AND BRANCH_CD='" & ccboBranch.Text.Replace("'", "''") & "' AND FIRMNAME='" & Me.leldfirmname.EditValue.ToString().Trim().Replace("'", "''") & "')"
 
             If pSqlMode = "HR" Then
                 pSqlRandom = CStr(Rnd())
@@ -155,8 +158,9 @@ Partial Public Class frmBulkSubBrokerage
 
 
     Private Sub ctxtsubcode1_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtsubcode1.KeyDown, ctxtsubcode2.KeyDown
+        Dim search As frmCommonSearch = Nothing
         Try
-            Dim search As New frmCommonSearch
+            search = New frmCommonSearch
             Dim wsplit As String = ""
             Dim swrdar() As String
             Dim strsql1 As String = ""
@@ -212,6 +216,8 @@ Partial Public Class frmBulkSubBrokerage
             End If
         Catch ex As Exception
             ProcessErr(ex, Nothing)
+        Finally
+            If search IsNot Nothing Then search.Dispose()
         End Try
     End Sub
 
