@@ -71,7 +71,7 @@ Partial Public Class frmBulkSubBrokerage
     ''' </summary>
     Private Sub ctxtsubcode4_keydown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles ctxtldsubcode4.KeyDown, ctxtldsubcode3.KeyDown
         Try
-            Dim search As New frmCommonSearch
+            Dim search As frmCommonSearch
             Dim SearchSQL As String = ""
             Dim aArray() As String
             Dim querystr As String = ""
@@ -121,6 +121,8 @@ Partial Public Class frmBulkSubBrokerage
                     querystr = aarr(0)
 
                 End If
+                search = New frmCommonSearch
+                Using search
                 With search
                     pubSearchValue = ""
                     .pcSearchFormCap = "Group Code List"
@@ -143,6 +145,7 @@ Partial Public Class frmBulkSubBrokerage
                     ' SearchFiledsList, so the three orders must stay aligned.
                     sender.EditValue = aArray(1).ToString()
                 End With
+                End Using
 
             End If
 
