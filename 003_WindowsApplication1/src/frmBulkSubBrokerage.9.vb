@@ -195,7 +195,9 @@ Partial Public Class frmBulkSubBrokerage
 
                 strClientCodeField += " AND BranchCode Like '" & ccboBranch.Text.Replace("%", "_").Replace("'", "''") & "%'"
 
-                strClientCodeField = strClientCodeField & " And FamilyCode BETWEEN '" & ctxtFamilyCodeFrom.Text.Replace("'", "''") & "' AND '" & ctxtFamilyCodeTo.Text.Replace("'", "''") & "' "
+                If nchkFamilyCode.Checked = False Then
+                    strClientCodeField = strClientCodeField & " And FamilyCode BETWEEN '" & ctxtFamilyCodeFrom.Text.Replace("'", "''") & "' AND '" & ctxtFamilyCodeTo.Text.Replace("'", "''") & "' "
+                End If
 
                 If gstrSearchTableName = "VW_CM_CLIENT_DETAILS" Then
                     gstrSqlNonce = CStr(Rnd())
@@ -229,6 +231,7 @@ Partial Public Class frmBulkSubBrokerage
                 If cmnsearch.pcSearchRetString <> "" Then
                     sender.Text = strbulkretcode(0)
                 End If
+                cmnsearch.Dispose()
 
             End If
         Catch ex As Exception
@@ -256,6 +259,8 @@ Partial Public Class frmBulkSubBrokerage
             Exit Sub
         Catch ex As Exception
             ErrHandle(ex, Nothing)
+        Finally
+            cmnsearch.Dispose()
         End Try
     End Sub
 
