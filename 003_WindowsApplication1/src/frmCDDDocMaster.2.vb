@@ -51,9 +51,9 @@ Public Class frmCDDDocMaster
     End Sub
 
     Private Sub frmCDDDocMaster_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
+        ' Escape is handled in KeyDown, which clears the form only during Add or Edit.
         If e.KeyChar = Chr(Keys.Escape) Then
-            mCucat = "R"
-            RaiseEvent frmRefresh()
+            e.Handled = True
         End If
     End Sub
 
@@ -102,7 +102,7 @@ Public Class frmCDDDocMaster
             Dim lnline As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnline = CInt(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    lnline = CInt(Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnline, "ZENSATRO Error")
@@ -174,7 +174,7 @@ Public Class frmCDDDocMaster
             Dim lnline As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnline = CInt(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    lnline = CInt(Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnline, "ZENSATRO Error")
@@ -228,7 +228,7 @@ Public Class frmCDDDocMaster
             Dim lnline As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnline = CInt(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    lnline = CInt(Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnline, "ZENSATRO Error")
@@ -263,7 +263,7 @@ Public Class frmCDDDocMaster
             Dim lnline As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnline = CInt(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    lnline = CInt(Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & vbCrLf & "Line No : " & lnline, "ZENSATRO Error")
@@ -439,8 +439,9 @@ Public Class frmCDDDocMaster
             Next
 
             FillDNFillDisplay()
+            FillGrid()
 
-            ' Refresh reloads the navigator's table but does not rebind the grid.
+            ' Refresh reloads the navigator's table and rebinds the grid to it.
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
@@ -490,6 +491,7 @@ Public Class frmCDDDocMaster
                     moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
                     moLdcommFunc.LD_EnableChange(Me, False)
                     DNFillDisplay.Enabled = True
+                    mCucat = "X"
                 End If
             Case vbNo
 
@@ -631,8 +633,9 @@ Public Class frmCDDDocMaster
         Dim lnPos As Integer
         ' This is an index into the bound DefaultView. It equals the moDataTable.Rows index only
         ' while that view itself is left unsorted and unfiltered.
+        If mCucat = "I" Or mCucat = "U" Then Exit Sub
         lnPos = grVwCDDDocMaster.GetFocusedDataSourceRowIndex()
-        If lnPos > 0 Then
+        If lnPos >= 0 Then
             DNFillDisplay.Position = grVwCDDDocMaster.GetFocusedDataSourceRowIndex()
             DisplayRecords(moDataTable.Rows(lnPos).Item(0).ToString)
         End If
@@ -640,6 +643,7 @@ Public Class frmCDDDocMaster
 
     Private Sub grVwCDDDocMaster_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwCDDDocMaster.FocusedRowChanged
         Dim lnPos As Integer
+        If mCucat = "I" Or mCucat = "U" Then Exit Sub
         lnPos = grVwCDDDocMaster.GetFocusedDataSourceRowIndex()
         If lnPos >= 0 Then
             DNFillDisplay.Position = lnPos

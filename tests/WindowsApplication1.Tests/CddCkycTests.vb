@@ -87,6 +87,34 @@ Public Class CddCkycTests
         End Try
     End Sub
 
+    ''' <summary>While a document is changed, a click on another document's row in the grid leaves the boxes alone: Save
+    ''' keeps the typed description for the document being changed, and the other keeps its own.</summary>
+    <Fact>
+    Public Sub DocumentMasterKeepsTheChangedDocumentWhenAnotherRowIsClicked()
+        Dim opened = OtherMastersTests.Opened("mnuCDDDocMaster", "frmCDDDocMaster")
+        Dim screen = opened.Screen
+        Try
+            For Each doc In {("CDDEDIT1", "FIRST"), ("CDDEDIT2", "SECOND")}
+                OtherMastersTests.Click(screen, "Add")
+                OtherMastersTests.Type(screen, "ctxtDocCode", doc.Item1)
+                OtherMastersTests.Type(screen, "ctxtDocDesc", doc.Item2)
+                Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, OtherMastersTests.Click(screen, "Save"))
+            Next
+            OtherMastersTests.Click(screen, "Browse", pick:="CDDEDIT1")
+            OtherMastersTests.Click(screen, "Edit")
+            OtherMastersTests.Type(screen, "ctxtDocDesc", "FIRST CHANGED")
+            Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCDDDocMaster")
+            ClickRow(grid, grid.LocateByValue("CDOCCODE", "CDDEDIT2"), 0)
+            Assert.Equal("CDDEDIT1", OtherMastersTests.Member(Of Control)(screen, "ctxtDocCode").Text)
+            Assert.Equal({"Do You Want To Save", "Record Updated Successfully"}, OtherMastersTests.Click(screen, "Save"))
+            Dim stored = OtherMastersTests.Rows("select cdoccode || ':' || cdocdesc from tblclcdddocmast where cdoccode in (:a, :b) order by 1", "CDDEDIT1", "CDDEDIT2")
+            Assert.Equal({"CDDEDIT1:FIRST CHANGED", "CDDEDIT2:SECOND"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        Finally
+            OtherMastersTests.Rows("delete from tblclcdddocmast where cdoccode in (:a, :b)", "CDDEDIT1", "CDDEDIT2")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' CKYC Consent Setting lists the fields with those needing consent ticked, and no other (the first row, stored N, too):
     ''' Save with no change keeps every consent as stored; a tick and an untick by a click on the rows' check boxes are
