@@ -52,8 +52,8 @@ Public Class frmCDDDocMaster
 
     Private Sub frmCDDDocMaster_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so Escape reaches the form from any control and in any mode. KeyDown
-        ' raises the same cancel while in New or Edit.
-        If e.KeyChar = Chr(Keys.Escape) Then
+        ' raises the cancel while in New or Edit, so it is not raised here in those modes.
+        If e.KeyChar = Chr(Keys.Escape) AndAlso Not (pcMode = gConst.ModeNew Or pcMode = gConst.ModeEdit) Then
             pcMode = "cancel"
             RaiseEvent pevCancel()
         End If
@@ -107,7 +107,7 @@ Public Class frmCDDDocMaster
             ' carries no line information.
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)) Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    intpos = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index + 6)
+                    intpos = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, vbCrLf & "Error Message => " & ex.Message & vbCrLf & "Error Method => " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Error Line => " & intpos, "Common Master")
@@ -157,7 +157,7 @@ Public Class frmCDDDocMaster
             Dim intpos As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)) Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    intpos = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index + 6)
+                    intpos = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             Dim result = DevExpress.XtraEditors.XtraMessageBox.Show(Me, vbCrLf & "Error Message => " & ex.Message & vbCrLf & "Error Method => " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Error Line => " & intpos, "Common Master")
@@ -192,7 +192,7 @@ Public Class frmCDDDocMaster
             Dim intpos As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)) Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    intpos = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index + 6)
+                    intpos = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             Dim result = DevExpress.XtraEditors.XtraMessageBox.Show(Me, vbCrLf & "Error Message => " & ex.Message & vbCrLf & "Error Method => " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Error Line => " & intpos, "Common Master")
@@ -217,7 +217,7 @@ Public Class frmCDDDocMaster
             Dim intpos As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)) Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    intpos = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index + 6)
+                    intpos = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", System.Text.RegularExpressions.RegexOptions.None, System.TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             Dim result = DevExpress.XtraEditors.XtraMessageBox.Show(Me, vbCrLf & "Error Message => " & ex.Message & vbCrLf & "Error Method => " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Error Line => " & intpos, "Common Master")
