@@ -39,9 +39,7 @@ Partial Public Class frmCDSLCharges
             ' Yes saves, No keeps the form in edit mode, and Cancel skips the save but still drops
             ' through to lock the form and reload, discarding the edits.
             If dlgRes_YesNo = vbYes Then
-                ' The master-code entry takes this quote character, not the edit mode, so it must
-                ' be set before the list is built.
-                strMenuoperation = ControlChars.Quote
+                ' The master-code entry takes the current edit mode.
                 Dim t_sqlArrayList As New ArrayList
 
                 With t_sqlArrayList
