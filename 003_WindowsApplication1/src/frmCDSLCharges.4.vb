@@ -30,35 +30,35 @@ Partial Public Class frmCDSLCharges
             ' the previous value in place.
             Select Case leAMC.Text
                 Case "Select"
-                    dpvalue = 0
+                    amcvalue = 0
                 Case "Jan"
-                    dpvalue = 1
+                    amcvalue = 1
                 Case "Feb"
-                    dpvalue = 2
+                    amcvalue = 2
                 Case "Mar"
-                    dpvalue = 3
+                    amcvalue = 3
                 Case "Apr"
-                    dpvalue = 4
+                    amcvalue = 4
                 Case "May"
-                    dpvalue = 5
+                    amcvalue = 5
                 Case "Jun"
-                    dpvalue = 6
+                    amcvalue = 6
                 Case "Jul"
-                    dpvalue = 7
+                    amcvalue = 7
                 Case "Aug"
-                    dpvalue = 8
+                    amcvalue = 8
                 Case "Sep"
-                    dpvalue = 9
+                    amcvalue = 9
                 Case "Oct"
-                    dpvalue = 10
+                    amcvalue = 10
                 Case "Nov"
-                    dpvalue = 11
+                    amcvalue = 11
                 Case "Dec"
-                    dpvalue = 12
+                    amcvalue = 12
                 Case "Apr/Oct"
-                    dpvalue = 13
+                    amcvalue = 13
                 Case "Jan/Jul"
-                    dpvalue = 14
+                    amcvalue = 14
             End Select
         Catch ce1 As Exception
             callErrorHandlerLog(ce1, Me)
@@ -103,9 +103,9 @@ Partial Public Class frmCDSLCharges
                 Case "First"
                     ipos = 0
                 Case "PrevItem"
-                    ipos = ipos + 1
-                Case "NextItem"
                     ipos = ipos - 1
+                Case "NextItem"
+                    ipos = ipos + 1
                 Case "Last"
                     ipos = tbldata.Rows.Count() - 1
             End Select
