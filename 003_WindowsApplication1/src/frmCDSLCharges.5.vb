@@ -75,8 +75,7 @@ Partial Public Class frmCDSLCharges
         Try
             Dim strsql As String = ""
             Dim strNone As String = ""
-            ' When the query returns no rows, the grid keeps its previous data source and column
-            ' layout.
+            ' When the query returns no rows, the grid is cleared.
             odt = Nothing
             strsql = ocdsl.getCDSLCharges(gnCurrentCompany, 7, "", "", ctxtMainCode.Text, gnCurrentExchange)
             odt = FillData(strsql, gnCurrentExchange)
@@ -112,6 +111,8 @@ Partial Public Class frmCDSLCharges
                     .Columns("SHARING").DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
                     .Columns("SHARING").DisplayFormat.FormatString = "0.00"
                 End With
+            Else
+                grChargesmaster.DataSource = Nothing
             End If
         Catch ex As Exception
             GeneralException(ex, Me)
@@ -184,7 +185,7 @@ Partial Public Class frmCDSLCharges
             End If
             ' Encoding.Default is the system ANSI code page, so the byte written for the ChrW(189)
             ' delimiter depends on that code page.
-            Dim swfile As New StreamWriter(strPath, False, System.Text.Encoding.Default)
+            Using swfile As New StreamWriter(strPath, False, System.Text.Encoding.Default)
             With grvwCharges
                 For introw As Integer = 0 To .RowCount - 1
                     ' Writing stops at the first row whose id is missing or blank, so later rows
@@ -216,6 +217,7 @@ Partial Public Class frmCDSLCharges
             ' A single "$" line after the charge lines marks the end of the data.
             swfile.WriteLine("$")
             swfile.Close()
+            End Using
 
         Catch ex As Exception
             GeneralException(ex, Me)

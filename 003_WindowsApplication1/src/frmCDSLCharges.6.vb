@@ -935,6 +935,8 @@ Public Class frmCDSLCharges
                     .Columns("FreeInst").DisplayFormat.FormatString = "#;-#; "
                 End With
 
+            Else
+                grChargesmaster.DataSource = Nothing
             End If
 
         Catch ex As Exception
