@@ -671,10 +671,12 @@ Public Class frmCDSLCharges
 
             If Format(grvwCharges.GetRowCellValue(e.RowHandle, "ToDate"), "dd/MM/yyyy").ToString = "" Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("To date for fees cannot be blank", "ZENSATRO - " & Text)
+                e.Valid = False
                 grvwCharges.Focus()
                 Exit Sub
             End If
-            ' When a row ends before the open-ended date, a follow-on row is inserted directly
+            ' When a row ends before the open-ended date and the next row is not already for the
+            ' same fee, a follow-on row is inserted directly
             ' after it. For example, a ToDate on the last day of a month gives the new row a
             ' FromDate on the first of the next month. The new row ends at 31/12/2999, has zero
             ' amounts and InclInCds N, so the periods stay contiguous.
@@ -682,26 +684,31 @@ Public Class frmCDSLCharges
                 ldToDate = CDate(grvwCharges.GetRowCellValue(e.RowHandle, "ToDate"))
                 ldToDate = ldToDate.AddDays(1)
 
-                dtrow = moDataTable.NewRow()
-                dtrow(0) = grvwCharges.GetRowCellValue(e.RowHandle, "FeeCode")
-                dtrow(1) = grvwCharges.GetRowCellValue(e.RowHandle, "Description")
-                ' Inserting at e.RowHandle + 1 assumes grid row handles equal DataTable row
-                ' positions, so the view must not be sorted or filtered.
-                moDataTable.Rows.InsertAt(dtrow, e.RowHandle + 1)
-                ' Rebinds so the view shows the inserted row before its cells are set by handle.
-                grChargesmaster.DataSource = moDataTable.DefaultView
-                grvwCharges.UpdateCurrentRow()
-                With grvwCharges
-                    .SetRowCellValue(e.RowHandle + 1, "FixedAmt", 0)
-                    .SetRowCellValue(e.RowHandle + 1, "MinAmt", 0)
-                    .SetRowCellValue(e.RowHandle + 1, "MaxAmt", 0)
-                    .SetRowCellValue(e.RowHandle + 1, "Percent", 0)
-                    .SetRowCellValue(e.RowHandle + 1, "PerCert", 0)
-                    .SetRowCellValue(e.RowHandle + 1, "FreeInst", 0)
-                    .SetRowCellValue(e.RowHandle + 1, "InclInCds", "N")
-                    .SetRowCellValue(e.RowHandle + 1, "FromDate", ldToDate)
-                    .SetRowCellValue(e.RowHandle + 1, "ToDate", "31/12/2999")
-                End With
+                If e.RowHandle + 1 < grvwCharges.RowCount AndAlso Convert.ToString(grvwCharges.GetRowCellValue(e.RowHandle + 1, "FeeCode")) = Convert.ToString(grvwCharges.GetRowCellValue(e.RowHandle, "FeeCode")) Then
+                    ' The next row already continues this fee, so only its FromDate follows on.
+                    grvwCharges.SetRowCellValue(e.RowHandle + 1, "FromDate", ldToDate)
+                Else
+                    dtrow = moDataTable.NewRow()
+                    dtrow(0) = grvwCharges.GetRowCellValue(e.RowHandle, "FeeCode")
+                    dtrow(1) = grvwCharges.GetRowCellValue(e.RowHandle, "Description")
+                    ' Inserting at e.RowHandle + 1 assumes grid row handles equal DataTable row
+                    ' positions, so the view must not be sorted or filtered.
+                    moDataTable.Rows.InsertAt(dtrow, e.RowHandle + 1)
+                    ' Rebinds so the view shows the inserted row before its cells are set by handle.
+                    grChargesmaster.DataSource = moDataTable.DefaultView
+                    grvwCharges.UpdateCurrentRow()
+                    With grvwCharges
+                        .SetRowCellValue(e.RowHandle + 1, "FixedAmt", 0)
+                        .SetRowCellValue(e.RowHandle + 1, "MinAmt", 0)
+                        .SetRowCellValue(e.RowHandle + 1, "MaxAmt", 0)
+                        .SetRowCellValue(e.RowHandle + 1, "Percent", 0)
+                        .SetRowCellValue(e.RowHandle + 1, "PerCert", 0)
+                        .SetRowCellValue(e.RowHandle + 1, "FreeInst", 0)
+                        .SetRowCellValue(e.RowHandle + 1, "InclInCds", "N")
+                        .SetRowCellValue(e.RowHandle + 1, "FromDate", ldToDate)
+                        .SetRowCellValue(e.RowHandle + 1, "ToDate", "31/12/2999")
+                    End With
+                End If
 
             End If
         Catch ex As Exception
@@ -894,9 +901,12 @@ Public Class frmCDSLCharges
                 " tblDpClFees@cmcdsllink " + _
                 " Where(tblClFees.nFeesCode = tblDpClFees.nFeesCode)" + _
                 " and 	tblclfees.nfeescode!=0"
-            ' Loads the saved charge rows for the main code now shown in ctxtMainCode. That field
-            ' must be filled first.
+            ' Loads the saved charge rows for the main code now shown in ctxtMainCode and the firm
+            ' selected in leDP. Those fields must be filled first.
             lcSearchString = lcSearchString + " and 	tblClFees.cFeesmaincode='" + ctxtMainCode.Text.Replace("'", "''") + "'"
+            If leDP.GetColumnValue("NFIRMNUMBER") IsNot Nothing Then
+                lcSearchString = lcSearchString + " and 	tblClFees.nfirmnumber =" + leDP.GetColumnValue("NFIRMNUMBER").ToString.Trim()
+            End If
 
             lcSearchString = lcSearchString + " order by tblClFees.nFeescode "
 
@@ -1024,6 +1034,7 @@ Public Class frmCDSLCharges
     Private Sub GenerateFile()
         Dim lcTr As String
         Dim lcSch As String
+        Dim sw As StreamWriter = Nothing
         Try
             lcTr = ""
             ' The name comes from the time of day, so two saves within the same second reuse the
@@ -1036,7 +1047,7 @@ Public Class frmCDSLCharges
                 Kill(lcTr)
             End If
             ' Encoding.Default is the system ANSI code page.
-            Dim sw As StreamWriter = New StreamWriter(lcTr, False, System.Text.Encoding.Default)
+            sw = New StreamWriter(lcTr, False, System.Text.Encoding.Default)
             With grvwCharges
                 For nRow As Integer = 0 To .RowCount - 1
 
@@ -1070,7 +1081,11 @@ Public Class frmCDSLCharges
             sw.WriteLine(",,,,")
             sw.Close()
         Catch ex As Exception
-            CatchOperations(ex, Me)
+            Throw
+        Finally
+            If sw IsNot Nothing Then
+                sw.Close()
+            End If
         End Try
     End Sub
 
