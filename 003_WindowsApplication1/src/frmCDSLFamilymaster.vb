@@ -224,7 +224,7 @@ Public Class FrmCDSLFamilymaster
 
         Dim lsFirmCode As String = ldr(MASTER_FIRM_NO).ToString()
         Dim lsAutoGen As String = ldr(AUTOGEN_YM).ToString()
-        FindIndex(String.Format(MASTER_FIRM_NO & "='{0}'", lsFirmCode), lsAutoGen, True, True)
+        FindIndex(String.Format(MASTER_FIRM_NO & "='{0}'", lsFirmCode.Replace("'", "''")), lsAutoGen, True, True)
     End Sub
     Public Overrides Sub FillDNFillDisplay()
 
@@ -346,6 +346,7 @@ Public Class FrmCDSLFamilymaster
             AddHandler pform.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
             Dim pcInt As Windows.Forms.DialogResult = .ShowDialog(Me)
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Exit Sub
             End If
         End With
@@ -355,10 +356,11 @@ Public Class FrmCDSLFamilymaster
         If RetDs.Count > 0 Then
             Dim msAutoGen As Object = pform.grvwBrowse.GetRowCellValue(pform.grvwBrowse.FocusedRowHandle, AUTOGEN_YM)
             Dim msFirmId As Object = pform.grvwBrowse.GetRowCellValue(pform.grvwBrowse.FocusedRowHandle, MASTER_FIRM_NO)
-            Dim msFindIndexString As String = MASTER_FIRM_NO & EQUAL & "'" & msFirmId & "'"
+            Dim msFindIndexString As String = MASTER_FIRM_NO & EQUAL & "'" & Convert.ToString(msFirmId).Replace("'", "''") & "'"
             FindIndex(msFindIndexString, msAutoGen, True, False)
         End If
         RemoveHandler pform.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        pform.Dispose()
         pform = Nothing
 
     End Sub
@@ -390,10 +392,11 @@ Public Class FrmCDSLFamilymaster
         If RetDs.Count > 1 Then
             Dim lsAutoGen As Object = pform.grvwSearch.GetRowCellValue(pform.grvwSearch.FocusedRowHandle, AUTOGEN_YM)
             Dim lsFamilyCode As Object = pform.grvwSearch.GetRowCellValue(pform.grvwSearch.FocusedRowHandle, MASTER_FIRM_NO)
-            Dim pcx As Object = MASTER_FIRM_NO & EQUAL & "'" & lsFamilyCode & "'"
+            Dim pcx As Object = MASTER_FIRM_NO & EQUAL & "'" & Convert.ToString(lsFamilyCode).Replace("'", "''") & "'"
             FindIndex(pcx, lsAutoGen, True, False)
         End If
         RemoveHandler pform.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        pform.Dispose()
         pform = Nothing
     End Sub
 
