@@ -67,6 +67,7 @@ Public Class frmCDSLPromotersDefMasters
         Dim InputString As String = ""
 
         Dim reply As String = ""
+        Try
         If Me.GrVwISINDetails.RowCount <> 0 Then
             With Me.GrVwISINDetails
                 ' Each grid row becomes one line "ISINCode,ISINName", in grid order. A final line
@@ -78,11 +79,13 @@ Public Class frmCDSLPromotersDefMasters
                     InputString = ""
                 Next
                 writer.WriteLine(",,,,")
-                ' Closed before the copy below, so every buffered line is in the file that gets
-                ' copied.
-                writer.Close()
             End With
         End If
+        Finally
+            ' Closed before the copy below, so every buffered line is in the file that gets
+            ' copied.
+            writer.Close()
+        End Try
 
         Dim strdestination As String = ""
         If GetLink() = "cmnsdllink" Then
@@ -391,7 +394,7 @@ Public Class frmCDSLPromotersDefMasters
             lcQuery = lcQuery & " select tblclmast.cclientboid, tblclmast.cclientname as ""ClientName"" from tblclmast@" & GetLink() & "  where tblclmast.cclientboid='" & Me.cTxtClientCode.Text.Replace("'", "''") & "'"
             ldt1 = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErrString)
             If ldt1.Rows.Count = 0 Then
-                moCcmTooltip.ShowToolTip(chkCboEditFirmNo, "Enter valid Client Code.", System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.BottomRight, True)
+                moCcmTooltip.ShowToolTip(cTxtClientCode, "Enter valid Client Code.", System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.BottomRight, True)
                 e.Cancel = True
             Else
                 Me.cTxtClientName.Text = ldt1.Rows(0)("ClientName").ToString
