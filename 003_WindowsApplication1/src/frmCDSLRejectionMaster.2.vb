@@ -55,9 +55,10 @@ Public Class frmCDSLRejectionMaster
         Dim drNew As DataRow
         Dim lcRejectionCode As String
         drNew = grVWAllData.GetFocusedDataRow()
+        If drNew Is Nothing Then Exit Sub
         lcRejectionCode = drNew.Item("RejectionCode").ToString
-        ' Keeps the edit panel on the row focused in the grid. Assumes a focused row exists, since
-        ' drNew is used without a check.
+        ' Keeps the edit panel on the row focused in the grid. Nothing is done when no data row
+        ' is focused.
         FindIndex(String.Format(" RejectionCode = '{0}' ", lcRejectionCode), Nothing, True, True)
     End Sub
 
@@ -123,7 +124,7 @@ Public Class frmCDSLRejectionMaster
             moHelper.GetSave_Helper()
             GetAllData()
             CommonAfterOperation(Nothing)
-        ElseIf Me.mnuBarAutomate.msgBoxResult = Windows.Forms.DialogResult.Yes Then
+        ElseIf Me.mnuBarAutomate.msgBoxResult = Windows.Forms.DialogResult.No Then
             CommonAfterOperation(Nothing)
         End If
 

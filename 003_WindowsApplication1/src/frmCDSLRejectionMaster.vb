@@ -37,6 +37,7 @@ Public Class frmCDSLRejectionMaster : Inherits FrmCDSLBase : Implements IZensatr
     End Function
     Public Overrides Sub FocusRowChanged(ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Dim dr As DataRow = grVWAllData.GetFocusedDataRow()
+        If dr Is Nothing Then Exit Sub
         Dim lcOwnerName As String = dr("CDSLRejectionCode").ToString()
         Dim lcWhere = String.Format(" WHERE DpmDpId='{0}'", lcOwnerName.Replace("'", "''"))
         FindIndex(lcWhere, Nothing, True, True)
