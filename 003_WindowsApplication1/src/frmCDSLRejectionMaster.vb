@@ -39,7 +39,7 @@ Public Class frmCDSLRejectionMaster : Inherits FrmCDSLBase : Implements IZensatr
         Dim dr As DataRow = grVWAllData.GetFocusedDataRow()
         If dr Is Nothing Then Exit Sub
         Dim lcOwnerName As String = dr("CDSLRejectionCode").ToString()
-        Dim lcWhere = String.Format(" WHERE DpmDpId='{0}'", lcOwnerName.Replace("'", "''"))
+        Dim lcWhere = String.Format(" WHERE CDSLRejectionCode='{0}'", lcOwnerName.Replace("'", "''"))
         FindIndex(lcWhere, Nothing, True, True)
     End Sub
     Public Sub DisplayRecord(Optional ByVal LnStr As Integer = 0, Optional ByVal pFirmNo As String = Nothing)
