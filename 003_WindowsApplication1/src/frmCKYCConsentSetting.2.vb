@@ -77,6 +77,8 @@ Public Class frmCKYCConsentSetting
                         lcSql = lcSql & " update tblckycconsent set cconsent='N' where ccolumncaption='" & grvwConsent.GetRowCellValue(iLoop, "Field Name").ToString.Trim.Replace("'", "''") & "'"
                         moDataTable = ModDataCall.LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcResult)
                     End If
+                    ' A failed update has been shown by the data call; no success is reported then.
+                    If Not lcResult.StartsWith("99") Then Exit Sub
                 Next
                 XtraMessageBox.Show("Consent Setting Save Successfully", "ZENSATRO -" & Me.Text, MessageBoxButtons.OK)
                 ' Reloading shows the ticks as stored rather than as clicked.

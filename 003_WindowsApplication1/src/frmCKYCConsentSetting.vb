@@ -61,6 +61,7 @@ Public Class frmCKYCConsentSetting
                 ' Every visible row is written, not just changed ones: selected rows become "Y",
                 ' all others "N". RowCount covers only rows passing the auto filter.
                 For i As Integer = 0 To grvwConsent.RowCount - 1
+                    strError = ""
                     If grvwConsent.IsRowSelected(i) Then
                         CKYCSetting = "Y"
                         ' The query must return a SrlNo column; its trimmed value keys the update.
@@ -73,6 +74,10 @@ Public Class frmCKYCConsentSetting
                         strSetting = objBOMastabout.getCKYCConsentSetting(g_Db, 2, CKYCSetting, strRowSrlNo, g_ConnectionString)
                         mTableData = Oracle_Connection.LD_GetDataTable(strSetting, Applicationname, Username, Computername(0), strError, g_ConnectionString)
 
+                    End If
+                    If strError <> "" Then
+                        XtraMessageBox.Show(strError, "Attention - " & Me.Text, MessageBoxButtons.OK)
+                        Exit Sub
                     End If
                 Next
 
