@@ -188,14 +188,14 @@ Public Class frmCKYCResponseFile
             lcSql += "        decode(tbltempckycdet.COCCUPATION,'B-01','Business','O-01','Others–Professional','O-02','Others-Self Employed',"
             lcSql += "               'O-03','Others–Retired','O-04','Others–Housewife','O-05','Others-Student','S-01','Service-Public Sector',"
             lcSql += "               'S-02','Service-Private Sector','S-03','Service-Government Sector','X-01','Not Categorized') as ""CKYCOccupation"","
-            lcSql += "        decode(tblccmkracldetails.coccupationcode,'S-02','Private Sector Service','S-02','Public Sector','B-01','Business',"
-            lcSql += "               'O-01','Professional','X-01','Agriculturist','O-03','Retired','O-04','Housewife','O-05','Student',"
-            lcSql += "		 'X-01','Forex Dealer','S-03','Government Service','X-01','Others','O-02','Self Employed','X-01','Not Categorized') as ""CCMOccupation"","
+            lcSql += "        decode(tblccmkracldetails.coccupationcode,'B-01','Business','O-01','Others–Professional','O-02','Others-Self Employed',"
+            lcSql += "               'O-03','Others–Retired','O-04','Others–Housewife','O-05','Others-Student','S-01','Service-Public Sector',"
+            lcSql += "               'S-02','Service-Private Sector','S-03','Service-Government Sector','X-01','Not Categorized') as ""CCMOccupation"","
             lcSql += "        tbltempckycdet.DDATEOFBIRTH as ""CKYCDateOFBirth"","
             lcSql += "        tblcldetails.ddateofbirth as ""CCMDateOFBirth"","
             lcSql += "        decode(tbltempckycdet.CRESIDENTIALSTATUS,'01','Resident Individual','02','Non Resident Indian','03','Foreign National',"
             lcSql += "               '04','Person of Indian Origin') as ""CKYCResidentialStatus"","
-            lcSql += "        decode(tblccmkracldetails.cresdstatuscode,'R','Resident Individual','N','Non-Resident Individual',"
+            lcSql += "        decode(tblccmkracldetails.cresdstatuscode,'R','Resident Individual','N','Non Resident Indian',"
             lcSql += "		 'P','Foreign National','O','Person of Indian Origin') as ""CCMResidentialStatus"","
             lcSql += "        nvl(tbltempckycdet.CTAXIDNUMBER, ' ') as ""CKYCTaxIdNumber"","
             lcSql += "        nvl(tblccmclfatcadetails.ctaxpayidnumber1, ' ') as ""CCMTaxIdNumber"","
@@ -375,9 +375,9 @@ Public Class frmCKYCResponseFile
             lcSql += "        decode(tbltempckycdet.COCCUPATION,'B-01','Business','O-01','Others–Professional','O-02','Others-Self Employed',"
             lcSql += "		 'O-03','Others–Retired','O-04','Others–Housewife','O-05','Others-Student','S-01','Service-Public Sector',"
             lcSql += "               'S-02','Service-Private Sector','S-03','Service-Government Sector','X-01','Not Categorized') as ""CKYCOccupation"","
-            lcSql += "        decode(tblccmkracldetails.coccupationcode,'S-02','Private Sector Service','S-02','Public Sector','B-01','Business',"
-            lcSql += "               'O-01','Professional','X-01','Agriculturist','O-03','Retired','O-04','Housewife','O-05','Student','X-01','Forex Dealer',"
-            lcSql += "               'S-03','Government Service','X-01','Others','O-02','Self Employed','X-01','Not Categorized') as ""CCMOccupation"","
+            lcSql += "        decode(tblccmkracldetails.coccupationcode,'B-01','Business','O-01','Others–Professional','O-02','Others-Self Employed',"
+            lcSql += "               'O-03','Others–Retired','O-04','Others–Housewife','O-05','Others-Student','S-01','Service-Public Sector',"
+            lcSql += "               'S-02','Service-Private Sector','S-03','Service-Government Sector','X-01','Not Categorized') as ""CCMOccupation"","
             lcSql += "        tbltempckycdet.DDATEOFBIRTH as ""CKYCDateOFBirth"","
             lcSql += "        case"
             lcSql += "          when tblclmast.nAccounttype in (4, 5) then"
@@ -389,7 +389,7 @@ Public Class frmCKYCResponseFile
             lcSql += "        end as ""CCMDateOFBirth"","
             lcSql += "        decode(tbltempckycdet.CRESIDENTIALSTATUS,'01','Resident Individual','02','Non Resident Indian',"
             lcSql += "               '03','Foreign National','04','Person of Indian Origin') as ""CKYCResidentialStatus"","
-            lcSql += "        decode(tblccmkracldetails.cresdstatuscode,'R','Resident Individual','N','Non-Resident Individual',"
+            lcSql += "        decode(tblccmkracldetails.cresdstatuscode,'R','Resident Individual','N','Non Resident Indian',"
             lcSql += "               'P','Foreign National','O','Person of Indian Origin') as ""CCMResidentialStatus"","
             lcSql += "        nvl(tbltempckycdet.CTAXIDNUMBER, ' ') as ""CKYCTaxIdNumber"","
             lcSql += "        nvl(tblccmclfatcadetails.ctaxpayidnumber1, ' ') as ""CCMTaxIdNumber"","
@@ -607,9 +607,9 @@ Public Class frmCKYCResponseFile
             lcSql += "        decode(tbltempckycdet.COCCUPATION,'B-01','Business','O-01','Others–Professional','O-02','Others-Self Employed',"
             lcSql += "               'O-03','Others–Retired','O-04','Others–Housewife','O-05','Others-Student','S-01','Service-Public Sector',"
             lcSql += "               'S-02','Service-Private Sector','S-03','Service-Government Sector','X-01','Not Categorized') as ""CKYCOccupation"","
-            lcSql += "        decode(tblccmkracldetails.coccupationcode,'S-02','Private Sector Service','S-02','Public Sector','B-01','Business',"
-            lcSql += "               'O-01','Professional','X-01','Agriculturist','O-03','Retired','O-04','Housewife','O-05','Student',"
-            lcSql += "               'X-01','Forex Dealer','S-03','Government Service','X-01','Others','O-02','Self Employed','X-01','Not Categorized') as ""CCMOccupation"","
+            lcSql += "        decode(tblccmkracldetails.coccupationcode,'B-01','Business','O-01','Others–Professional','O-02','Others-Self Employed',"
+            lcSql += "               'O-03','Others–Retired','O-04','Others–Housewife','O-05','Others-Student','S-01','Service-Public Sector',"
+            lcSql += "               'S-02','Service-Private Sector','S-03','Service-Government Sector','X-01','Not Categorized') as ""CCMOccupation"","
             lcSql += "        tbltempckycdet.DDATEOFBIRTH as ""CKYCDateOFBirth"","
             lcSql += "        case"
             lcSql += "          when tblclmast.nAccounttype in (4, 5) then"
@@ -621,7 +621,7 @@ Public Class frmCKYCResponseFile
             lcSql += "        end as ""CCMDateOFBirth"","
             lcSql += "        decode(tbltempckycdet.CRESIDENTIALSTATUS,'01','Resident Individual','02','Non Resident Indian',"
             lcSql += "               '03','Foreign National','04','Person of Indian Origin') as ""CKYCResidentialStatus"","
-            lcSql += "        decode(tblccmkracldetails.cresdstatuscode,'R','Resident Individual','N','Non-Resident Individual',"
+            lcSql += "        decode(tblccmkracldetails.cresdstatuscode,'R','Resident Individual','N','Non Resident Indian',"
             lcSql += "               'P','Foreign National','O','Person of Indian Origin') as ""CCMResidentialStatus"","
             lcSql += "        nvl(tbltempckycdet.CTAXIDNUMBER, ' ') as ""CKYCTaxIdNumber"","
             lcSql += "        nvl(tblccmclfatcadetails.ctaxpayidnumber1, ' ') as ""CCMTaxIdNumber"","
@@ -816,9 +816,13 @@ Public Class frmCKYCResponseFile
                                 ' case-insensitive, so MUMBAI and Mumbai count as equal. Leading
                                 ' and trailing spaces still count as differences.
                                 If ckycdata = ccmdata Then
-                                    grvwCKYC.Columns(colcount).Visible = False
-                                    grvwCKYC.Columns(colcount + 1).Visible = False
+                                    If dtReconcileData.Select("CFIELDNAME = '" & ccolumnname & "'").Length = 0 Then
+                                        grvwCKYC.Columns(colcount).Visible = False
+                                        grvwCKYC.Columns(colcount + 1).Visible = False
+                                    End If
                                 Else
+                                    grvwCKYC.Columns(colcount).Visible = True
+                                    grvwCKYC.Columns(colcount + 1).Visible = True
 
                                     ' Values are added by position, so they land as CCMDATA then
                                     ' CKYCDATA, which is the reverse of the source pair's order.
@@ -826,8 +830,10 @@ Public Class frmCKYCResponseFile
 
                                 End If
                             ElseIf IsDBNull(grvwCKYC.GetRowCellValue(rowcount, grvwCKYC.Columns(colcount))) And IsDBNull(grvwCKYC.GetRowCellValue(rowcount, grvwCKYC.Columns(colcount + 1))) Then
-                                grvwCKYC.Columns(colcount).Visible = False
-                                grvwCKYC.Columns(colcount + 1).Visible = False
+                                If dtReconcileData.Select("CFIELDNAME = '" & ccolumnname & "'").Length = 0 Then
+                                    grvwCKYC.Columns(colcount).Visible = False
+                                    grvwCKYC.Columns(colcount + 1).Visible = False
+                                End If
                             End If
 
                         End If
@@ -945,10 +951,10 @@ Public Class frmCKYCResponseFile
 
                 Dim lcdelimitter As String = "|"
                 Dim fileline As New StringBuilder
-                ' The stamp holds only day, year, 12-hour hour and seconds, so two saves can
-                ' produce the same name. Because the writer is opened with False, the later save
-                ' overwrites the earlier file.
-                Dim lcCKYCDataFile As String = "CKYC_DataReconcile" & Now.ToString("ddyyyyhhss") & ".txt"
+                ' The stamp holds day, month, year, 24-hour hour, minutes and seconds. Because the
+                ' writer is opened with False, a second save within the same second overwrites the
+                ' earlier file.
+                Dim lcCKYCDataFile As String = "CKYC_DataReconcile" & Now.ToString("ddMMyyyyHHmmss") & ".txt"
                 ' Encoding.Default writes in the machine's ANSI code page, so characters outside
                 ' it are not kept.
                 Dim w As New StreamWriter(gcLocalOutPutFolder & "/" & lcCKYCDataFile, False, Encoding.Default)
