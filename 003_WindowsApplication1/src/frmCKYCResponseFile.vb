@@ -330,7 +330,7 @@ Public Class frmCKYCResponseFile
                 objSRWrite.WriteLine(oStr)
                 objSRWrite.Close()
 
-                If FileExists(gp_dataexportpath, lstrFileName) = True Then
+                If FileExists(gp_dataexportpath & StaticCKYCQueryResponseDownloadPath, lstrFileName) = True Then
                     larrValue = New ArrayList()
                     With larrValue
                         .Add(DatabaseReference.UIParameter)
@@ -339,8 +339,8 @@ Public Class frmCKYCResponseFile
                         ' A checked box sends NO and an unchecked box sends YES.
                         .Add(StaticTransmittoCDSLParameter & IIf(chkTransmittoCDSL.Checked, ApplicationConstants.NO, ApplicationConstants.YES))
                         .Add(StaticTransmittoNSDLParameter & IIf(chkTransmittoNSDL.Checked, ApplicationConstants.NO, ApplicationConstants.YES))
-                        ' lstrCKYCfilePath holds the file name from the last import attempt, or is
-                        ' empty if none was made this session.
+                        ' lstrCKYCfilePath holds the file name from the last successful import, or
+                        ' is empty if none was made this session.
                         .Add(StaticCKYCFileNameParameter & lstrCKYCfilePath)
                     End With
                     strResponse = CStr(LD_ExecuteProcedure(StaticProc_KYC_CKYC_ACK_RESPONSE_SAVE, larrValue, StaticUltraGridDelimiter, StaticConsetStringDelimiterThree, StaticConsetStringDelimiterTwo(0), 1))
@@ -390,9 +390,6 @@ Public Class frmCKYCResponseFile
                     If gstrAckResFileName = "" Then
                         Return
                     End If
-                    ' Set before the duplicate check, so the name is kept even when this import is
-                    ' rejected or fails, and Save and Transmit then use it.
-                    lstrCKYCfilePath = gstrAckResFileName
                     ' A False result is treated as a file that is already loaded.
                     If isAlreadyExists(CStr(StaticstrCKYCfilePath), StaticProc_Conset_CKYC_KYC_Ack_Resp_ValFile, Nothing, Nothing, gp_dataimportpath, gp_DelimitChar) = False Then
                         Dim retValue As DialogResult = DisplayMessage(StaticDuplicateFileLoadMsg, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
@@ -412,6 +409,8 @@ Public Class frmCKYCResponseFile
                         Return
                     Else
                         Dim retValue As DialogResult = XtraMessageBox.Show(lstrResponse.Substring(2), ApplicationConstants.APPLICATION_TITLE + Me.Text, System.Windows.Forms.MessageBoxButtons.OK)
+                        ' The name is kept only after a success code, and Save and Transmit then use it.
+                        lstrCKYCfilePath = gstrAckResFileName
                         ' Runs only after a success code, then returns to the first tab.
                         ShowValidateConsentData()
                         ShowValidateACknowlodgeData()
@@ -478,7 +477,7 @@ Public Class frmCKYCResponseFile
                 .Add(DatabaseReference.UIParameter)
                 .Add(StaticCKYCQueryResponseFileName & lstrCKYCfilePath)
             End With
-            ' Uses lstrCKYCfilePath, which stays empty until an import has been attempted.
+            ' Uses lstrCKYCfilePath, which stays empty until an import has succeeded.
             strResponse = CStr(LD_ExecuteProcedure(StaticProc_KYC_CKYC_ACK_RESPONSE_TRANSMIT, larrValue, StaticUltraGridDelimiter, StaticConsetStringDelimiterThree, StaticConsetStringDelimiterTwo(0), 1))
             WaitForm.Instance.mblnexportMessage = False
             If strResponse.Substring(0, 2) <> StaticSuccessParameter Then
