@@ -65,6 +65,7 @@ Public Class frmCallConfirmation
             ElseIf grvwCallconfirmation.GetRowCellValue(0, "Status").ToString = "Pending" Then
                 lcCallstatus = "P"
             Else
+                WaitForm.Instance.Loading("Loading...", Nothing) = False
                 ZensatroShowMessage(" Please select the status")
                 Return False
             End If
@@ -168,7 +169,7 @@ Public Class frmCallConfirmation
             Else
                 ' Strips the "99" code and "~" separators, leaving only the procedure's message
                 ' text for the caller.
-                lcReturnMsg = mcProcMsg.ToString.Replace("99", "").Replace("~", "").Trim()
+                lcReturnMsg = mcProcMsg.ToString.Substring(2).Replace("~", "").Trim()
                 Return True
             End If
 
