@@ -49,7 +49,8 @@ Public Class frmCallConfirmation
                 'If Clicked Yes Saves the Changes
             ElseIf response = System.Windows.Forms.DialogResult.No Then
                 'If Clicked No Reloads the Changes in the Grid
-                frmRejectionList.OnRejectionLoad(DayEndProcessModuleMasters)
+                getConfirmationDetailQyery()
+                grConCallConfirmation.DataSource = GetDataTable(getFullQueryData, IsCipherRequired)
                 Return False
             ElseIf response = System.Windows.Forms.DialogResult.Cancel Then
                 'If Clicked Cancel then Go back to the same screen
@@ -60,13 +61,13 @@ Public Class frmCallConfirmation
             Dim Tableinfo As String = String.Empty
             Dim ConfirmationStatus As String = String.Empty
 
-            If grvwCallconfirmation.GetRowCellValue(0, "TableInfo").ToString() = CallConfirmationModule1 Then
+            If Convert.ToString(grvwCallconfirmation.GetRowCellValue(0, "TableInfo")) = CallConfirmationModule1 Then
 
                 ConfirmationStatus = CallConfirmationModule1
-            ElseIf grvwCallconfirmation.GetRowCellValue(0, "TableInfo").ToString() = CallConfirmationModule2 Then
+            ElseIf Convert.ToString(grvwCallconfirmation.GetRowCellValue(0, "TableInfo")) = CallConfirmationModule2 Then
 
                 ConfirmationStatus = CallConfirmationModule2
-            ElseIf grvwCallconfirmation.GetRowCellValue(0, "TableInfo").ToString() = CallConfirmationModule4 Then
+            ElseIf Convert.ToString(grvwCallconfirmation.GetRowCellValue(0, "TableInfo")) = CallConfirmationModule4 Then
 
                 ConfirmationStatus = CallConfirmationModule4
             Else
@@ -131,6 +132,9 @@ Public Class frmCallConfirmation
 
         Catch ex As Exception
             LogException(ex, Me)
+            WaitForm.Instance("", Nothing) = False
+            AppUtils.ShowMessage(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error, Nothing)
+            Return False
         End Try
     End Function
 
