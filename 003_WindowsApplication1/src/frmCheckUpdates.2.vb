@@ -157,10 +157,11 @@ Public Class frmCheckUpdates
                 WaitForm.Instance("Downloading...", Me) = True
                 Dim SaveFileDialog1 As New SaveFileDialog
                 SaveFileDialog1.FileName = "ccmupdate.zip"
+                SaveFileDialog1.DefaultExt = ".zip"
                 If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+                    WaitForm.Instance("Loading...", Nothing) = False
                     Exit Sub
                 End If
-                SaveFileDialog1.DefaultExt = ".zip"
                 folderpath = SaveFileDialog1.FileName
                 downloadVersion(folderpath)
                 WaitForm.Instance("Loading...", Nothing) = False
@@ -178,7 +179,9 @@ Public Class frmCheckUpdates
         Dim sourcepath As String
         Dim byteRead As Integer
         Dim buffer As Byte()
-        Dim filein As FileStream
+        Dim filein As FileStream = Nothing
+        Dim response As FtpWebResponse = Nothing
+        Dim dtream As Stream = Nothing
         Try
 
             sourcepath = gcHostname & "/" + "ccmupdate.zip"
@@ -189,8 +192,8 @@ Public Class frmCheckUpdates
             request.UseBinary = True
             request.Method = WebRequestMethods.Ftp.DownloadFile
 
-            Dim response As FtpWebResponse = DirectCast(request.GetResponse, FtpWebResponse)
-            Dim dtream As Stream = response.GetResponseStream
+            response = DirectCast(request.GetResponse, FtpWebResponse)
+            dtream = response.GetResponseStream
 
             If Directory.Exists(lcfilepath) Then
                 Directory.Delete(lcfilepath, True)
@@ -212,6 +215,10 @@ Public Class frmCheckUpdates
             XtraMessageBox.Show("File is downloaded To " + lcfilepath, "ZENSATRO - " & Me.Text)
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            If filein IsNot Nothing Then filein.Close()
+            If dtream IsNot Nothing Then dtream.Close()
+            If response IsNot Nothing Then response.Close()
         End Try
     End Sub
 

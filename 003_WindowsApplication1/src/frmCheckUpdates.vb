@@ -132,10 +132,10 @@ Public Class frmCheckUpdates
                             WaitForm.Instance("", Me) = True
                             Dim savefd As New SaveFileDialog
                             savefd.FileName = "WindowsApplication1.exe"
+                            savefd.DefaultExt = ".exe"
                             If savefd.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                                 Exit Sub
                             End If
-                            savefd.DefaultExt = "*.exe"
                             Dim location As String = savefd.FileName
                             downloadupdates(location)
                             WaitForm.Instance("", Nothing) = False
