@@ -134,6 +134,7 @@ Public Class frmCheckUpdates
                             savefd.FileName = "WindowsApplication1.exe"
                             savefd.DefaultExt = ".exe"
                             If savefd.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+                                WaitForm.Instance("", Nothing) = False
                                 Exit Sub
                             End If
                             Dim location As String = savefd.FileName
@@ -159,10 +160,10 @@ Public Class frmCheckUpdates
             request.KeepAlive = False
             request.UseBinary = True
             request.Method = System.Net.WebRequestMethods.Ftp.DownloadFile
-            Dim response As System.Net.FtpWebResponse = request.GetResponse()
-            Dim responseStream As IO.Stream = response.GetResponseStream()
+            Using response As System.Net.FtpWebResponse = request.GetResponse()
+            Using responseStream As IO.Stream = response.GetResponseStream()
             If System.IO.Directory.Exists(filepath) Then System.IO.Directory.Delete(filepath, True)
-            Dim fs As New System.IO.FileStream(filepath, System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
+            Using fs As New System.IO.FileStream(filepath, System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
             Const buffteLength As Integer = 2048
             Dim buff As Byte() = New Byte(buffteLength - 1) {}
             Dim contentLen As Integer = 0
@@ -173,7 +174,10 @@ Public Class frmCheckUpdates
             responseStream.Close()
             fs.Flush()
             fs.Close()
+            End Using
+            End Using
             response.Close()
+            End Using
             WaitForm.Instance("", Nothing) = False
             Dim DRResponse As DialogResult = XtraMessageBox.Show("Selected CCM update has been downloaded and placed on " + filepath, "CONTOSO NOTIFIER" + Me.Text)
         Catch ex As Exception
