@@ -38,7 +38,7 @@ Partial Public Class frmClientBrokUpdation
             Dim vitenNameValue As String
             ' The dialog gets the BROK_CALC_ON value of the focused row, even though the click has
             ' to land on ITEM_NAME.
-            vitenNameValue = grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("BROK_CALC_ON")).ToString()
+            vitenNameValue = Convert.ToString(grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("BROK_CALC_ON")))
             Dim objdispuser As New frmDisplayJobBrok(vitenNameValue)
             objdispuser.ShowDialog(Me)
             objdispuser = Nothing
@@ -116,10 +116,9 @@ Partial Public Class frmClientBrokUpdation
                         ' this column.
                         If vresult = 6 Then
 
-                            ' Only the focused row and the rows below it are updated. Rows above
-                            ' keep their own charge basis, e.g. focus on row 3 of 10 updates rows
-                            ' 3 to 9. Rows with a blank SUBL_CODE are skipped.
-                            For i = currentrow To grvwldjobbingbrokerage.RowCount - 1
+                            ' Every loaded row is updated, from the first row to the last.
+                            ' Rows with a blank SUBL_CODE are skipped.
+                            For i = 0 To grvwldjobbingbrokerage.RowCount - 1
                                 If grvwldjobbingbrokerage.GetRowCellValue(i, "SUBL_CODE").ToString().Trim() <> String.Empty Then
                                     grvwldjobbingbrokerage.SetRowCellValue(i, "BROK_CALC_ON", strval.ToString())
                                 End If
@@ -240,7 +239,7 @@ Partial Public Class frmClientBrokUpdation
             sitemFirmShortCode = vFirmShortName
             Dim vitenNameValue As String
             ' The dialog gets the EXC_CHARGE_ON value of the focused row, not the item name.
-            vitenNameValue = grvwextrabrokerage.GetRowCellValue(grvwextrabrokerage.FocusedRowHandle, grvwextrabrokerage.Columns("EXC_CHARGE_ON")).ToString()
+            vitenNameValue = Convert.ToString(grvwextrabrokerage.GetRowCellValue(grvwextrabrokerage.FocusedRowHandle, grvwextrabrokerage.Columns("EXC_CHARGE_ON")))
             Dim objdispuser As New frmLanbeDexExtracharge(vitenNameValue)
             Dim res As System.Windows.Forms.DialogResult = objdispuser.ShowDialog(Me)
             objdispuser = Nothing
