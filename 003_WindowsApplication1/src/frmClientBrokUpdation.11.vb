@@ -101,7 +101,7 @@ Partial Public Class frmClientBrokUpdation
                                 If ClientBrokUpdDeliveryDateExist(strCode, strName, grvwextrabrokerage, cnt, "", CInt(grvwextrabrokerage.GetRowCellValue(cnt, "Quantity")), CStr(grvwextrabrokerage.GetRowCellValue(cnt, "Brokerage")), "Brokerage") = True Then
                                     Exit Sub
                                 End If
-                                If Format(grvwextrabrokerage.GetRowCellValue(cnt, "DeliveryDate"), "dd/MM/yyyy").ToString < "" Then
+                                If Format(grvwextrabrokerage.GetRowCellValue(cnt, "DeliveryDate"), "dd/MM/yyyy").ToString <> "" Then
                                     strSyncBrok = (grvwextrabrokerage.GetRowCellValue(cnt, "Brokerage")).ToString
                                     ' AddNewRow moves focus to the new row, so the edited row's
                                     ' handle is kept and focus is restored below.
@@ -187,10 +187,12 @@ Partial Public Class frmClientBrokUpdation
                     Dim frmDelBrokDisplay As New frmDisplayDelbrok(strSQLDelBrok)
                     Dim dlgDelBrok As Windows.Forms.DialogResult
                     ' The details form opens modal with this form as owner. Any exception from it
-                    ' is dropped.
+                    ' is only logged.
                     dlgDelBrok = frmDelBrokDisplay.ShowDialog(Me)
+                    frmDelBrokDisplay.Dispose()
                     frmDelBrokDisplay = Nothing
                 Catch ex As Exception
+                    ClientErrorLog(ex, Nothing)
                 End Try
             End If
         End If
