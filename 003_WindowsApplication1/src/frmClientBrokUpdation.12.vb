@@ -90,12 +90,8 @@ Partial Public Class frmClientBrokUpdation
                                 ' moves the focus.
                                 strValue = (.GetRowCellValue(irow, "End_DateP")).ToString
                                 .AddNewRow()
-                                .UpdateCurrentRow()
-                                ' The appended row is taken to be the last row in the view.
-                                Dim INnewrow As Integer = (.RowCount - 1)
-                                ' Focus goes back to the edited row, so the user keeps editing
-                                ' where they were.
-                                .FocusedRowHandle = intRowCount
+                                ' The appended row is the focused new row until it is committed.
+                                Dim INnewrow As Integer = .FocusedRowHandle
                                 .SetRowCellValue(INnewrow, "SegmentName", .GetRowCellValue(irow, "SegmentName"))
                                 .SetRowCellValue(INnewrow, "Narration", .GetRowCellValue(irow, "Narration"))
                                 .SetRowCellValue(INnewrow, "End_DateP", strValue)
@@ -106,6 +102,10 @@ Partial Public Class frmClientBrokUpdation
                                 ' The source code "NEW" marks the appended row as created here
                                 ' rather than loaded.
                                 .SetRowCellValue(INnewrow, "Source_Cd", "NEW")
+                                .UpdateCurrentRow()
+                                ' Focus goes back to the edited row, so the user keeps editing
+                                ' where they were.
+                                .FocusedRowHandle = intRowCount
                             End If
                         End If
                     End If
@@ -124,7 +124,7 @@ Partial Public Class frmClientBrokUpdation
             ' can always be left.
             If grvwldturnoverbrokerage.FocusedColumn.FieldName = "Eff_DateP" Then
                 If IsDBNull(grvwldturnoverbrokerage.GetRowCellValue(intRow, "Eff_DateP")) Then
-                    Dim dig As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Please enter the End Date.", "BCS")
+                    Dim dig As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Please enter the Start Date.", "BCS")
                     Exit Sub
                 End If
                 Dim strexCode As String = grvwldturnoverbrokerage.GetRowCellValue(intRow, "SegmentName")
