@@ -39,9 +39,9 @@ Partial Public Class frmClientBrokUpdation
             ' A null firm value throws here; the catch below logs it and nothing changes.
             If leFirm.EditValue.ToString.Trim <> "" Then
                 mRowIndex = grvwldturnoverbrokerage.FocusedRowHandle
-                ' A negative handle, such as the new-item row, is read as the first data row.
+                ' A negative handle, such as the new-item row, is not a data row and is skipped.
                 If mRowIndex < 0 Then
-                    mRowIndex = 0
+                    Exit Sub
                 End If
                 ' Rows with a blank DP id are treated as empty and ignored.
                 If grvwldturnoverbrokerage.GetRowCellValue(mRowIndex, sx1906_dpid).ToString.Trim <> "" Then
@@ -90,17 +90,14 @@ Partial Public Class frmClientBrokUpdation
                                     If Format(grvwldturnoverbrokerage.GetRowCellValue(mRowIndex, sx1906_erachangeddt), sxf1).ToString < sxe61 Then
                                         mChargeInd = grvwldturnoverbrokerage.GetRowCellValue(mRowIndex, sx1906_chargeind).ToString
                                         Dim mGrvwRowHandle As Integer = grvwldturnoverbrokerage.FocusedRowHandle
-                                        ' The split adds a new row. UpdateCurrentRow commits it,
-                                        ' and the last handle (RowCount - 1) is taken to be that
-                                        ' new row.
+                                        ' The split adds a new row and fills it while it is still
+                                        ' the focused new row. UpdateCurrentRow then commits it.
                                         grvwldturnoverbrokerage.AddNewRow()
-                                        grvwldturnoverbrokerage.UpdateCurrentRow()
-                                        Dim mRowCount As Integer = grvwldturnoverbrokerage.RowCount - 1
+                                        Dim mRowCount As Integer = grvwldturnoverbrokerage.FocusedRowHandle
                                         With grvwldturnoverbrokerage
-                                            ' Focus goes back to the edited row, and the new row
-                                            ' copies its keys, indicator and flags. The new row
-                                            ' gets the sxe61 date and the sx908 vcn code.
-                                            .FocusedRowHandle = mGrvwRowHandle
+                                            ' The new row copies the edited row's keys, indicator
+                                            ' and flags. The new row gets the sxe61 date and the
+                                            ' sx908 vcn code. Focus then goes back to the edited row.
                                             .SetRowCellValue(mRowCount, sx1906_dpid, .GetRowCellValue(mRowIndex, sx1906_dpid))
                                             .SetRowCellValue(mRowCount, sx1907_exchangeid, .GetRowCellValue(mRowIndex, sx1907_exchangeid))
                                             .SetRowCellValue(mRowCount, sx1906_chargeind, mChargeInd)
@@ -111,6 +108,8 @@ Partial Public Class frmClientBrokUpdation
                                             .SetRowCellValue(mRowCount, sxc2c3, .GetRowCellValue(mRowIndex, sxc2c3))
                                             .SetRowCellValue(mRowCount, sx1907_vcncode, sx908)
                                         End With
+                                        grvwldturnoverbrokerage.UpdateCurrentRow()
+                                        grvwldturnoverbrokerage.FocusedRowHandle = mGrvwRowHandle
                                     End If
                                 End If
                             End If
@@ -161,8 +160,10 @@ Partial Public Class frmClientBrokUpdation
 
             ' The row's vcn code, date and handle are saved now. DeleteBrok acts on this row even
             ' if focus moves before the item is clicked.
-            mVariationVcnCode = sender.GetRowCellValue(sender.FocusedRowHandle, sx1907_vcncode)
-            mEraChangedDt = sender.GetRowCellValue(sender.FocusedRowHandle, sx1906_erachangeddt)
+            Dim mVcnValue As Object = sender.GetRowCellValue(sender.FocusedRowHandle, sx1907_vcncode)
+            Dim mDtValue As Object = sender.GetRowCellValue(sender.FocusedRowHandle, sx1906_erachangeddt)
+            mVariationVcnCode = If(IsDBNull(mVcnValue), "", CStr(mVcnValue))
+            mEraChangedDt = If(IsDBNull(mDtValue), "", CStr(mDtValue))
             mGrvwRowIndex = sender.FocusedRowHandle
             popupMenu.Items.Add(New DevExpress.Utils.Menu.DXMenuItem(sx2b2c, AddressOf VariationForAllClient))
             e.Menu = popupMenu
