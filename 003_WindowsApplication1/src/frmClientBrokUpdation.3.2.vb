@@ -26,6 +26,7 @@ Partial Public Class frmClientBrokUpdation
             'check for empty form
             If ctxtclientcode.Text = "" Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Nothing to Edit", "ZENSATRO - " & Text)
+                Cursor = Cursors.Arrow
                 Exit Sub
             End If
 
@@ -34,7 +35,7 @@ Partial Public Class frmClientBrokUpdation
             ' literal.
             lcStr = lcStr & "Select ncommonclientnumber from tblclmast where cclientcode='" & ctxtclientcode.Text.Trim().Replace("'", "''") & "' "
             lobjClientForBrokerage = LD_DataTable(lcStr, gcUserId, gcUserPass, gcDataString(0), lcErrmsg)
-            If lobjClientForBrokerage Is Nothing Or lobjClientForBrokerage.Rows.Count = 0 Then
+            If lobjClientForBrokerage Is Nothing OrElse lobjClientForBrokerage.Rows.Count = 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Record not found", "ZENSATRO - " & Text)
                 Cursor = Cursors.Arrow
                 Exit Sub
