@@ -220,11 +220,11 @@ Partial Public Class frmClientBrokUpdation
             pcModeFlag = ""
             ldCommon.LD_ClearControls(Me)
             ldCommon.LD_EnableChange(Me, False)
-            ' Every toolbar item except Exit is re-enabled. Item names are compared
+            ' Every toolbar item, Exit included, is re-enabled. Item names are compared
             ' case-insensitively under Option Compare Text.
             For Each mnuIterator As Object In brMainMenu.Items
                 If mnuIterator.Name = "barBtnExit" Then
-                    mnuIterator.Enabled = False
+                    mnuIterator.Enabled = True
                 Else
                     mnuIterator.Enabled = True
                 End If
