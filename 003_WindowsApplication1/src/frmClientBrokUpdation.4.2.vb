@@ -21,6 +21,11 @@ Partial Public Class frmClientBrokUpdation
 
 #Region "Generate file"
     Private Sub GenerateFile()
+        Dim objProduct As StreamWriter = Nothing
+        Dim objJob As StreamWriter = Nothing
+        Dim objDelivery As StreamWriter = Nothing
+        Dim objTurnover As StreamWriter = Nothing
+        Dim objExtrabrokerage As StreamWriter = Nothing
         Try
             Dim lcStatusFileDel As String = ""
             Dim lcStatusFileTurn As String = ""
@@ -32,7 +37,7 @@ Partial Public Class frmClientBrokUpdation
             ltmstring = Now.ToString("ddMMyyHHmmss") & ".csv"
             lcStatusFilePro = "\product" & ltmstring
             mFileProduct = "product" & ltmstring
-            Dim objProduct As New StreamWriter(gcLocalOutPutFolder & "\" & lcStatusFilePro, False, Encoding.Default)
+            objProduct = New StreamWriter(gcLocalOutPutFolder & "\" & lcStatusFilePro, False, Encoding.Default)
             With moproducttable
                 For ltmrow = 0 To moproducttable.Rows.Count - 1
                     ' The product export stops at the first row with a blank description.
@@ -58,7 +63,7 @@ Partial Public Class frmClientBrokUpdation
             If CheckExchcount(grvwldjobbingbrokerage) = False Then
                 Exit Sub
             End If
-            Dim objJob As New StreamWriter(gcLocalOutPutFolder & lcStatusFileJob, False, Encoding.Default)
+            objJob = New StreamWriter(gcLocalOutPutFolder & lcStatusFileJob, False, Encoding.Default)
             ' Commits any cell still being edited so the values read below include the user's last
             ' change.
             grvwldjobbingbrokerage.CloseEditor()
@@ -92,7 +97,7 @@ Partial Public Class frmClientBrokUpdation
             If CheckExchcount(grvwlddeliverybrokerage) = False Then
                 Exit Sub
             End If
-            Dim objDelivery As New StreamWriter(gcLocalOutPutFolder & lcStatusFileDel, False, Encoding.Default)
+            objDelivery = New StreamWriter(gcLocalOutPutFolder & lcStatusFileDel, False, Encoding.Default)
             grvwlddeliverybrokerage.CloseEditor()
             grvwlddeliverybrokerage.ValidateEditor()
             With grvwlddeliverybrokerage
@@ -121,7 +126,7 @@ Partial Public Class frmClientBrokUpdation
             If CheckExchcount(grvwldturnoverbrokerage) = False Then
                 Exit Sub
             End If
-            Dim objTurnover As New StreamWriter(gcLocalOutPutFolder & lcStatusFileTurn, False, Encoding.Default)
+            objTurnover = New StreamWriter(gcLocalOutPutFolder & lcStatusFileTurn, False, Encoding.Default)
             grvwldturnoverbrokerage.CloseEditor()
             grvwldturnoverbrokerage.ValidateEditor()
             With grvwldturnoverbrokerage
@@ -148,7 +153,7 @@ Partial Public Class frmClientBrokUpdation
                 Exit Sub
             End If
 
-            Dim objExtrabrokerage As New StreamWriter(gcLocalOutPutFolder & lcStatusFileExtra, False, Encoding.Default)
+            objExtrabrokerage = New StreamWriter(gcLocalOutPutFolder & lcStatusFileExtra, False, Encoding.Default)
             grvwextrabrokerage.CloseEditor()
             grvwextrabrokerage.ValidateEditor()
             With grvwextrabrokerage
@@ -174,6 +179,12 @@ Partial Public Class frmClientBrokUpdation
             objExtrabrokerage.Close()
         Catch ex As System.Exception
             CatchOperations(ex, Me)
+        Finally
+            If objProduct IsNot Nothing Then objProduct.Close()
+            If objJob IsNot Nothing Then objJob.Close()
+            If objDelivery IsNot Nothing Then objDelivery.Close()
+            If objTurnover IsNot Nothing Then objTurnover.Close()
+            If objExtrabrokerage IsNot Nothing Then objExtrabrokerage.Close()
         End Try
     End Sub
 #End Region
@@ -205,6 +216,7 @@ Partial Public Class frmClientBrokUpdation
                 ' Rows already on the 31/12/2999 date are skipped; every other row needs a
                 ' matching row on that date for the same exchange, book type and product code.
                 If Format(logrid.GetRowCellValue(lnRow, "DVALIDUPTO"), "dd/MM/yyyy") <> "31/12/2999" Then
+                    lnDefaultCount = 0
                     lcExchCode = CStr(logrid.GetRowCellValue(lnRow, "CEXCHCODE"))
                     lcBookType = CStr(logrid.GetRowCellValue(lnRow, "CBOOKTYPE"))
                     lnProductCode = CInt(logrid.GetRowCellValue(lnRow, "NPROUCTCODE"))
@@ -215,9 +227,8 @@ Partial Public Class frmClientBrokUpdation
                             If logrid.GetRowCellValue(lnOther, "CEXCHCODE") = lcExchCode And logrid.GetRowCellValue(lnOther, "CBOOKTYPE") = lcBookType And logrid.GetRowCellValue(lnOther, "NPROUCTCODE") = lnProductCode Then
                                 If logrid.GetRowCellValue(lnOther, "DVALIDUPTO") = "31/12/2999" Then
                                     lbResult = True
-                                    ' lnDefaultCount keeps counting across all outer rows and is
-                                    ' never reset, so once any default row is found, the message
-                                    ' below stays hidden.
+                                    ' lnDefaultCount is reset for each outer row, so it shows
+                                    ' whether this row has a default row.
                                     lnDefaultCount = lnDefaultCount + 1
                                     Exit For
                                 End If
@@ -232,6 +243,10 @@ Partial Public Class frmClientBrokUpdation
                             End If
                         End If
                     Next
+                    If lnDefaultCount = 0 Then
+                        lbResult = False
+                        Exit For
+                    End If
                 End If
             Next
             ' lcExchCode and lcBookType hold the values of the last row checked, so the message
@@ -243,6 +258,7 @@ Partial Public Class frmClientBrokUpdation
             ' Passing Nothing means the handler gets no form, unlike the other handlers here,
             ' which pass Me.
             CatchOperations(ex, Nothing)
+            lbResult = False
         End Try
         Return lbResult
     End Function

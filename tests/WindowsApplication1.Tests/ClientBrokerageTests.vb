@@ -533,4 +533,24 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Client brokerage updation checks the dates before it writes the files: after Browse to client 2406 and Edit, the
+    ''' jobbing row of the other book (TRADE FOR TRADE) given a valid-upto date short of 31/12/2999, with no open-ended
+    ''' row of its own while the NSE normal row has one, is named in the default-date message.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientBrokerageUpdationNamesARowWithoutItsDefaultDate()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuClientBrokUpdation", shown)
+        Try
+            OtherMastersTests.Click(screen, "Browse", pick:="CB2406")
+            OtherMastersTests.Click(screen, "Edit")
+            Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwldjobbingbrokerage").SetRowCellValue(1, "DVALIDUPTO", New Date(2030, 3, 31))
+            Dim saved = OtherMastersTests.Click(screen, "Save", answer:=DialogResult.No)
+            Assert.Contains(saved, Function(caption) caption.StartsWith("Default Date is not set") AndAlso caption.Contains("TRADE FOR TRADE"))
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
 End Class
