@@ -74,7 +74,7 @@ Partial Public Class frmClientBrokUpdation
             End If
 
             If e.KeyCode = Keys.F10 Then
-                Dim lcfrmQuickSearch As New frmQuickSearch
+                Using lcfrmQuickSearch As New frmQuickSearch
                 lcfrmQuickSearch.SendToBack()
                 lcfrmQuickSearch.mcloption = "BANKMASTER"
                 lcfrmQuickSearch.MdiParent = Nothing
@@ -96,6 +96,7 @@ Partial Public Class frmClientBrokUpdation
                 ' ShowLDGridData.
                 mccommclinumber = lcfrmQuickSearch.mccomclno
                 showClientDetails(lcfrmQuickSearch.mcclientcode)
+                End Using
             End If
 
         Catch ex As Exception
