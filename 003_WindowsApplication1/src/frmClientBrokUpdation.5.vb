@@ -43,7 +43,7 @@ Partial Public Class frmClientBrokUpdation
 
             ' Only the send-note file has rptCS inserted between gstrFilePath and its name. The
             ' four brokerage files go directly under gstrFilePath.
-            Dim swSN As New StreamWriter(gstrFilePath & rptCS & strFileListNames, False, System.Text.Encoding.Default)
+            Using swSN As New StreamWriter(gstrFilePath & rptCS & strFileListNames, False, System.Text.Encoding.Default)
 
             Dim dtSendNote As DataTable = dtSendNoteList
             Dim ix As Integer
@@ -79,6 +79,7 @@ Partial Public Class frmClientBrokUpdation
             ' The closing marker is written even when no rows were written.
             swSN.WriteLine("</" & "file>")
             swSN.Close()
+            End Using
 
             ''End Brokerage
 
@@ -88,7 +89,7 @@ Partial Public Class frmClientBrokUpdation
             If (Not fillGrid(grvwldjobbingbrokerage)) Then
                 Exit Sub
             End If
-            Dim swJobbing As New StreamWriter(gstrFilePath & strJobbingFileName, False, System.Text.Encoding.Default)
+            Using swJobbing As New StreamWriter(gstrFilePath & strJobbingFileName, False, System.Text.Encoding.Default)
 
             ' Commits any cell still being edited, so GetRowCellValue reads the edited value
             ' rather than the stored one.
@@ -123,6 +124,7 @@ Partial Public Class frmClientBrokUpdation
 
             swJobbing.WriteLine("</" & "file>")
             swJobbing.Close()
+            End Using
 
             strDeliveryFileName = "DL_" & strFileDate
             strDeliveryFile = "DL_" & strFileDate
@@ -130,7 +132,7 @@ Partial Public Class frmClientBrokUpdation
             If (Not fillGrid(grvwlddeliverybrokerage)) Then
                 Exit Sub
             End If
-            Dim swDelivery As New StreamWriter(gstrFilePath & strDeliveryFileName, False, System.Text.Encoding.Default)
+            Using swDelivery As New StreamWriter(gstrFilePath & strDeliveryFileName, False, System.Text.Encoding.Default)
 
             grvwlddeliverybrokerage.CloseEditor()
             Dim bValidDelivery As Boolean = grvwlddeliverybrokerage.ValidateEditor()
@@ -166,6 +168,7 @@ Partial Public Class frmClientBrokUpdation
 
             swDelivery.WriteLine("</" & "file>")
             swDelivery.Close()
+            End Using
 
 
             strTurnOverFileName = "TO_" & strFileDate
@@ -174,7 +177,7 @@ Partial Public Class frmClientBrokUpdation
             If (Not fillGrid(grvwldturnoverbrokerage)) Then
                 Exit Sub
             End If
-            Dim swTurnOver As New StreamWriter(gstrFilePath & strTurnOverFileName, False, System.Text.Encoding.Default)
+            Using swTurnOver As New StreamWriter(gstrFilePath & strTurnOverFileName, False, System.Text.Encoding.Default)
 
             grvwldturnoverbrokerage.CloseEditor()
             Dim bValidTurnOver As Boolean = grvwldturnoverbrokerage.ValidateEditor()
@@ -207,6 +210,7 @@ Partial Public Class frmClientBrokUpdation
 
             swTurnOver.WriteLine("</" & "file>")
             swTurnOver.Close()
+            End Using
 
             strExtraFileName = "XT_" & strFileDate
             strExtraFile = "XT_" & strFileDate
@@ -216,7 +220,7 @@ Partial Public Class frmClientBrokUpdation
             End If
 
             ''Extra Brokerage
-            Dim swExtra As New StreamWriter(gstrFilePath & strExtraFileName, False, System.Text.Encoding.Default)
+            Using swExtra As New StreamWriter(gstrFilePath & strExtraFileName, False, System.Text.Encoding.Default)
 
             grvwextrabrokerage.CloseEditor()
             Dim bValidExtra As Boolean = grvwextrabrokerage.ValidateEditor()
@@ -252,6 +256,7 @@ Partial Public Class frmClientBrokUpdation
 
             swExtra.WriteLine("</" & "file>")
             swExtra.Close()
+            End Using
 
         Catch ex As Exception
             ' Any failure goes to ShowError. Files written before the failure are left in place.
