@@ -114,14 +114,14 @@ Partial Public Class frmClientBrokUpdation
     ''' opens the search. When mcUact is empty, nothing happens.
     ''' </summary>
     Private Sub ctxtClientCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtclientcode.KeyDown
-        Dim lofrmcomm As New frmCommonSearch
+        Dim lofrmcomm As frmCommonSearch = Nothing
         Dim lcQuery As String
         Dim larrResult() As String
         Try
             If (mcUact = "") Then Exit Sub
 
-            lofrmcomm = New frmCommonSearch
             If (gcClmastOption = "changeactype") Then
+                lofrmcomm = New frmCommonSearch
                 lcQuery = ""
                 lcQuery = lcQuery & "SELECT  TBLCLMAST.CClientcode as ""Client Code"",CCLIENTNAME AS ""Client Name"", "
                 lcQuery = lcQuery & "DECODE(TBLCLMAST.CCLIENTSTATUS, 'A', 'ACTIVE','V', 'VERIFIED', 'D', 'DUMMY', 'I','IN-ACTIVE','TRANSMITTED') "
@@ -168,6 +168,8 @@ Partial Public Class frmClientBrokUpdation
             End If
         Catch ex As Exception
             CatchOperations(ex, Nothing)
+        Finally
+            If lofrmcomm IsNot Nothing Then lofrmcomm.Dispose()
         End Try
     End Sub
 
