@@ -73,7 +73,6 @@ Partial Public Class frmClientBrokUpdation
                                 End If
                             Else
                                 If i = gv.RowCount - 1 And tempPosition = 0 Then
-                                    ValidateUniqueRecordDuplicates = False
                                     Exit For
                                 End If
                             End If
@@ -89,7 +88,8 @@ Partial Public Class frmClientBrokUpdation
                 confirmation = DevExpress.XtraEditors.XtraMessageBox.Show("Brokerage already Specified - Firm Code : " & mcFirmCode & " and Broker Code : " & mcBrokerCode & " for " & gv.Name, "Clientwise Brokeage")
             End If
         Catch e1 As Exception
-            ' On an exception the caller gets whatever result was assigned before the failure.
+            ' On an exception the caller gets False, so unchecked data is not accepted.
+            ValidateUniqueRecordDuplicates = False
             ProcessError(e1, Nothing)
         End Try
     End Function
@@ -254,10 +254,12 @@ Partial Public Class frmClientBrokUpdation
                 ' An empty client code means the search was closed without a pick, so the current
                 ' record is left unchanged.
                 If objQuickSearch.mcclientcode = "" Then
+                    objQuickSearch.Dispose()
                     Return
                 Else
                     mcComCLno = objQuickSearch.mccomclno
                     FillEditHeader(objQuickSearch.mcclientcode)
+                    objQuickSearch.Dispose()
                 End If
             End If
 
