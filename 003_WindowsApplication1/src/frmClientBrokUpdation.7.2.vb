@@ -206,7 +206,7 @@ Partial Public Class frmClientBrokUpdation
         End If
         If Format(ldvalidupto, "dd/MM/yyyy") = "31/12/2999" Then
             For lni = 0 To logrid.RowCount - 1
-                If logrid.GetRowCellValue(lnrecs, "CEXCHCODE") = lcexch Then
+                If lnrecs <> lncurrentrow AndAlso logrid.GetRowCellValue(lnrecs, "CEXCHCODE") = lcexch Then
                     If logrid.GetRowCellValue(lnrecs, "CBOOKTYPE") = lcBooktype Then
                         If logrid.GetRowCellValue(lnrecs, "NPROUCTCODE") = lnprod Then
                             If logrid.GetRowCellValue(lnrecs, "DVALIDUPTO") = "31/12/2999" Then
@@ -261,6 +261,7 @@ Partial Public Class frmClientBrokUpdation
             If grvwldjobbingbrokerage.FocusedColumn.FieldName = "DVALIDUPTO" Then
                 If IsDBNull(grvwldjobbingbrokerage.GetRowCellValue(lnrowhandle, "DVALIDUPTO")) Then
                     XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO -  Brokerage Validation")
+                    e.Allow = False
                     Exit Sub
                 End If
                 Dim lcnewexch As String = grvwldjobbingbrokerage.GetRowCellValue(lnrowhandle, "CEXCHCODE")

@@ -150,8 +150,8 @@ Partial Public Class frmClientBrokUpdation
             If grvwextrabrokerage.FocusedColumn.FieldName = "DVALIDUPTO" Then
                 If IsDBNull(grvwextrabrokerage.GetRowCellValue(lnCurrentrow, "DVALIDUPTO")) Then
                     XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO -  Brokerage Validation")
-                    ' e.Allow is not changed, so the warning does not hold focus on the row.
-                    ' Leaving the row still goes ahead.
+                    ' e.Allow is set to False, so the warning holds focus on the row.
+                    e.Allow = False
                     Exit Sub
                 Else
                     lcExch = CStr(grvwextrabrokerage.GetRowCellValue(lnCurrentrow, "CEXCHCODE"))
@@ -284,7 +284,7 @@ Partial Public Class frmClientBrokUpdation
     End Sub
     ''' <summary>
     ''' Runs before focus leaves a row of the delivery grid. It acts only when the valid-upto column
-    ''' is focused. The warning does not stop the row change.
+    ''' is focused. A missing date stops the row change.
     ''' </summary>
     Private Sub grvwlddeliverybrokerage_BeforeLeaveRow(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvwlddeliverybrokerage.BeforeLeaveRow
         Dim lnCurrentrow As Integer
@@ -298,6 +298,7 @@ Partial Public Class frmClientBrokUpdation
             If grvwlddeliverybrokerage.FocusedColumn.FieldName = "DVALIDUPTO" Then
                 If IsDBNull(grvwlddeliverybrokerage.GetRowCellValue(lnCurrentrow, "DVALIDUPTO")) Then
                     XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO -  Brokerage Validation")
+                    e.Allow = False
                     Exit Sub
                 Else
                     lcExch = CStr(grvwlddeliverybrokerage.GetRowCellValue(lnCurrentrow, "CEXCHCODE"))

@@ -142,7 +142,7 @@ Partial Public Class frmClientBrokUpdation
     End Sub
 
     ''' <summary>
-    ''' Leaving the row is never blocked here, because e.Allow is not changed; at most the date is
+    ''' Leaving the row is blocked only while the date is empty; otherwise at most the date is
     ''' set to 31/12/2999.
     ''' </summary>
     Private Sub grvwldturnoverbrokerage_BeforeLeaveRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvwldturnoverbrokerage.BeforeLeaveRow
@@ -161,6 +161,7 @@ Partial Public Class frmClientBrokUpdation
                 If IsDBNull(grvwldturnoverbrokerage.GetRowCellValue(lnrowhand, "DVALIDUPTO")) Then
 
                     XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO -  Brokerage Validation")
+                    e.Allow = False
                     Exit Sub
                 End If
 
