@@ -165,15 +165,11 @@ Partial Public Class frmClientBrokUpdation
 
                                 With grvwldjobbingbrokerage
                                     vrowindex = .FocusedRowHandle
-                                    ' UpdateCurrentRow commits the new row so it counts in
-                                    ' RowCount. Its index is then taken as RowCount - 1, e.g. 5
-                                    ' existing rows give index 5. Focus goes back to the edited
-                                    ' row, and currentrow still points at it, so the copies below
-                                    ' read from that row.
+                                    ' The new row is filled while it is the focused row, from
+                                    ' the edited row that currentrow still points at. It is then
+                                    ' committed and focus goes back to the edited row.
                                     .AddNewRow()
-                                    Dim b As Boolean = .UpdateCurrentRow()
-                                    i = .RowCount - 1
-                                    .FocusedRowHandle = vrowindex
+                                    i = .FocusedRowHandle
                                     .SetRowCellValue(i, "SUBL_CODE", .GetRowCellValue(currentrow, "SUBL_CODE"))
                                     .SetRowCellValue(i, "ITEM_NAME", .GetRowCellValue(currentrow, "ITEM_NAME"))
                                     .SetRowCellValue(i, "BROK_CALC_ON", strval)
@@ -182,6 +178,8 @@ Partial Public Class frmClientBrokUpdation
                                     .SetRowCellValue(i, "SLAB_TO", .GetRowCellValue(currentrow, "SLAB_TO"))
                                     .SetRowCellValue(i, "BROK_NO_OF_DAYS", .GetRowCellValue(currentrow, "BROK_NO_OF_DAYS"))
                                     .SetRowCellValue(i, "CustomCall", "No")
+                                    Dim b As Boolean = .UpdateCurrentRow()
+                                    .FocusedRowHandle = vrowindex
                                 End With
 
                             End If

@@ -107,12 +107,9 @@ Partial Public Class frmClientBrokUpdation
                                     ' handle is kept and focus is restored below.
                                     Dim selected As Integer = grvwextrabrokerage.FocusedRowHandle
                                     grvwextrabrokerage.AddNewRow()
-                                    grvwextrabrokerage.UpdateCurrentRow()
-                                    ' After UpdateCurrentRow, the new row is taken as the last
-                                    ' one. With 5 rows before, it is handle 5 of 6.
-                                    Dim intLastRow As Integer = grvwextrabrokerage.RowCount - 1
+                                    ' The new row is filled while it is the focused row.
+                                    Dim intLastRow As Integer = grvwextrabrokerage.FocusedRowHandle
                                     With grvwextrabrokerage
-                                        .FocusedRowHandle = selected
                                         .SetRowCellValue(intLastRow, "ScripCode", .GetRowCellValue(cnt, "ScripCode"))
                                         .SetRowCellValue(intLastRow, "Name", .GetRowCellValue(cnt, "Name"))
                                         .SetRowCellValue(intLastRow, "Brokerage", strSyncBrok)
@@ -123,6 +120,8 @@ Partial Public Class frmClientBrokUpdation
                                         .SetRowCellValue(intLastRow, "ClientRate", .GetRowCellValue(cnt, "ClientRate"))
                                         .SetRowCellValue(intLastRow, "Quantity", .GetRowCellValue(cnt, "Quantity"))
                                         .SetRowCellValue(intLastRow, "SrNo", "1")
+                                        .UpdateCurrentRow()
+                                        .FocusedRowHandle = selected
                                     End With
                                 End If
                             End If

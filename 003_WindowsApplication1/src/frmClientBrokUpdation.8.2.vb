@@ -107,14 +107,11 @@ Partial Public Class frmClientBrokUpdation
                             If Format(grvwldjobbingbrokerage.GetRowCellValue(lnCurrentrow, "DVALIDUPTO"), "dd/MM/yyyy").ToString < "31/12/2999" Then
                                 lcBrokCode = grvwldjobbingbrokerage.GetRowCellValue(lnCurrentrow, "CJOBBINGBROKCODE").ToString
                                 lnNewrow = grvwldjobbingbrokerage.FocusedRowHandle
-                                ' AddNewRow moves focus to the new row, and UpdateCurrentRow
-                                ' commits it. The last row handle is then taken as the added row.
-                                ' Focus returns to the saved handle before values are copied from
-                                ' the source row.
+                                ' AddNewRow moves focus to the new row, whose handle is kept while
+                                ' values are copied from the source row. UpdateCurrentRow then
+                                ' commits it and focus returns to the saved handle.
                                 grvwldjobbingbrokerage.AddNewRow()
-                                grvwldjobbingbrokerage.UpdateCurrentRow()
-                                lnCtr = grvwldjobbingbrokerage.RowCount - 1
-                                grvwldjobbingbrokerage.FocusedRowHandle = lnNewrow
+                                lnCtr = grvwldjobbingbrokerage.FocusedRowHandle
                                 grvwldjobbingbrokerage.SetRowCellValue(lnCtr, "CEXCHCODE", grvwldjobbingbrokerage.GetRowCellValue(lnCurrentrow, "CEXCHCODE"))
                                 grvwldjobbingbrokerage.SetRowCellValue(lnCtr, "CBOOKTYPE", grvwldjobbingbrokerage.GetRowCellValue(lnCurrentrow, "CBOOKTYPE"))
                                 grvwldjobbingbrokerage.SetRowCellValue(lnCtr, "CJOBBINGBROKCODE", lcBrokCode)
@@ -124,6 +121,8 @@ Partial Public Class frmClientBrokUpdation
                                 grvwldjobbingbrokerage.SetRowCellValue(lnCtr, "NPROUCTCODE", grvwldjobbingbrokerage.GetRowCellValue(lnCurrentrow, "NPROUCTCODE"))
                                 ' The new row gets CROWID "0" instead of the source row's value.
                                 grvwldjobbingbrokerage.SetRowCellValue(lnCtr, "CROWID", "0")
+                                grvwldjobbingbrokerage.UpdateCurrentRow()
+                                grvwldjobbingbrokerage.FocusedRowHandle = lnNewrow
                             End If
                         End If
                     End If
@@ -186,6 +185,7 @@ Partial Public Class frmClientBrokUpdation
             lccode = grvwextrabrokerage.GetRowCellValue(grvwextrabrokerage.FocusedRowHandle, grvwextrabrokerage.Columns("CEXTRACHARGESCODE")).ToString
             Dim frm As frmLanbeDexExtracharge = New frmLanbeDexExtracharge(lccode)
             Call frm.ShowDialog(Me)
+            frm.Dispose()
             frm = Nothing
         End If
     End Sub
@@ -255,14 +255,12 @@ Partial Public Class frmClientBrokUpdation
                             If Format(grvwextrabrokerage.GetRowCellValue(lnCurrentrow, "DVALIDUPTO"), "dd/MM/yyyy").ToString < "31/12/2999" Then
                                 lcBrokCode = grvwextrabrokerage.GetRowCellValue(lnCurrentrow, "CEXTRACHARGESCODE").ToString
                                 lnNewrow = grvwextrabrokerage.FocusedRowHandle
-                                ' Same sequence as the jobbing grid: commit the new row, take the
-                                ' last handle as that row, and restore focus before copying.
+                                ' Same sequence as the jobbing grid: fill the focused new row,
+                                ' then commit it and restore focus.
                                 grvwextrabrokerage.AddNewRow()
-                                grvwextrabrokerage.UpdateCurrentRow()
-                                lnCurrentRecord = grvwextrabrokerage.RowCount - 1
+                                lnCurrentRecord = grvwextrabrokerage.FocusedRowHandle
 
                                 With grvwextrabrokerage
-                                    .FocusedRowHandle = lnNewrow
                                     .SetRowCellValue(lnCurrentRecord, "CEXCHCODE", .GetRowCellValue(lnCurrentrow, "CEXCHCODE"))
                                     .SetRowCellValue(lnCurrentRecord, "CBOOKTYPE", .GetRowCellValue(lnCurrentrow, "CBOOKTYPE"))
                                     .SetRowCellValue(lnCurrentRecord, "CEXTRACHARGESCODE", lcBrokCode)
@@ -271,6 +269,8 @@ Partial Public Class frmClientBrokUpdation
                                     .SetRowCellValue(lnCurrentRecord, "CGROUPCODE", .GetRowCellValue(lnCurrentrow, "CGROUPCODE"))
                                     .SetRowCellValue(lnCurrentRecord, "NPROUCTCODE", .GetRowCellValue(lnCurrentrow, "NPROUCTCODE"))
                                     .SetRowCellValue(lnCurrentRecord, "CROWID", "0")
+                                    .UpdateCurrentRow()
+                                    .FocusedRowHandle = lnNewrow
                                 End With
 
                             End If
@@ -324,12 +324,14 @@ Partial Public Class frmClientBrokUpdation
             pcLDFirmcode = CStr(leFirm.EditValue)
             mbCalledFromClient = True
             lccode = grvwlddeliverybrokerage.GetRowCellValue(grvwlddeliverybrokerage.FocusedRowHandle, grvwlddeliverybrokerage.Columns("CDELIVERYBROKCODE")).ToString
-            ' Any error while building or showing the dialog is discarded without a message.
+            ' Any error while building or showing the dialog is passed to CatchOperations.
             Try
                 Dim frm As frmDisplayDelbrok = New frmDisplayDelbrok(lccode)
                 Call frm.ShowDialog(Me)
+                frm.Dispose()
                 frm = Nothing
             Catch ex As Exception
+                CatchOperations(ex, Nothing)
             End Try
         End If
     End Sub

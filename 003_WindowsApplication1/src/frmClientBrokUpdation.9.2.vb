@@ -112,11 +112,8 @@ Partial Public Class frmClientBrokUpdation
                                     lnproduct = .FocusedRowHandle
                                     lctempbroker = .GetRowCellValue(lnrowhand, "CDELIVERYBROKCODE").ToString()
                                     grvwlddeliverybrokerage.AddNewRow()
-                                    .UpdateCurrentRow()
-                                    ' The committed new row is taken to be the last row of the
-                                    ' view.
-                                    lnrowindex = grvwlddeliverybrokerage.RowCount - 1
-                                    .FocusedRowHandle = lnproduct
+                                    ' The new row is filled while it is the focused row.
+                                    lnrowindex = grvwlddeliverybrokerage.FocusedRowHandle
                                     .SetRowCellValue(lnrowindex, "CEXCHCODE", .GetRowCellValue(lnrowhand, "CEXCHCODE"))
                                     .SetRowCellValue(lnrowindex, "CBOOKTYPE", .GetRowCellValue(lnrowhand, "CBOOKTYPE"))
                                     .SetRowCellValue(lnrowindex, "CDELIVERYBROKCODE", lctempbroker)
@@ -125,6 +122,8 @@ Partial Public Class frmClientBrokUpdation
                                     .SetRowCellValue(lnrowindex, "CGROUPCODE", .GetRowCellValue(lnrowhand, "CGROUPCODE"))
                                     .SetRowCellValue(lnrowindex, "NPROUCTCODE", .GetRowCellValue(lnrowhand, "NPROUCTCODE"))
                                     .SetRowCellValue(lnrowindex, "CROWID", "0")
+                                    .UpdateCurrentRow()
+                                    .FocusedRowHandle = lnproduct
 
                                 End If
                             End If
@@ -297,11 +296,9 @@ Partial Public Class frmClientBrokUpdation
                                 lnproduct = grvwldturnoverbrokerage.FocusedRowHandle
 
                                 grvwldturnoverbrokerage.AddNewRow()
-                                grvwldturnoverbrokerage.UpdateCurrentRow()
-                                ' The committed new row is taken to be the last row of the view.
-                                lnrowindex = grvwldturnoverbrokerage.RowCount - 1
+                                ' The new row is filled while it is the focused row.
+                                lnrowindex = grvwldturnoverbrokerage.FocusedRowHandle
                                 With grvwldturnoverbrokerage
-                                    .FocusedRowHandle = lnproduct
                                     .SetRowCellValue(lnrowindex, "CEXCHCODE", .GetRowCellValue(lnrowhand, "CEXCHCODE"))
                                     .SetRowCellValue(lnrowindex, "CBOOKTYPE", .GetRowCellValue(lnrowhand, "CBOOKTYPE"))
                                     .SetRowCellValue(lnrowindex, "CTURNOVERBROKCODE", lctempbroker)
@@ -313,6 +310,8 @@ Partial Public Class frmClientBrokUpdation
                                     ' delivery renewal row does not.
                                     .SetRowCellValue(lnrowindex, "CFIRMNUMBER", .GetRowCellValue(lnrowhand, "CFIRMNUMBER"))
                                     .SetRowCellValue(lnrowindex, "CROWID", "0")
+                                    .UpdateCurrentRow()
+                                    .FocusedRowHandle = lnproduct
                                 End With
 
 
