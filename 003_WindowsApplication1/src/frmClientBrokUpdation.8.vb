@@ -43,12 +43,11 @@ Partial Public Class frmClientBrokUpdation
                 XtraMessageBox.Show(sSuccess.Trim.Substring(2), "Error - " & Me.Text, MessageBoxButtons.OK)
                 Exit Sub
             End If
-            ' An empty or missing result leaves the navigator on its previous data source. The
-            ' earlier records stay browsable.
+            ' The navigator always follows the latest result, even when it is empty or missing.
             If Not dt_BrokrMail Is Nothing Then
-                If dt_BrokrMail.Rows.Count > 0 Then
-                    DNFillDisplay.DataSource = dt_BrokrMail.DefaultView
-                End If
+                DNFillDisplay.DataSource = dt_BrokrMail.DefaultView
+            Else
+                DNFillDisplay.DataSource = Nothing
             End If
         Catch ex As Exception
             Call showExceptionMsg(ex, Me)
@@ -97,10 +96,10 @@ Partial Public Class frmClientBrokUpdation
                 If (str = "Last") Then
                     lnPosition = dt_BrokrMail.Rows.Count - 1
                 Else
-                    If (str = "NextPage") Then
+                    If (str = "NextPage" Or str = "Next") Then
                         lnPosition = lnPosition + 1
                     Else
-                        If (str = "PrevPage") Then
+                        If (str = "PrevPage" Or str = "Prev") Then
                             lnPosition = lnPosition - 1
                         End If
                     End If
@@ -165,9 +164,10 @@ Partial Public Class frmClientBrokUpdation
     ''' </summary>
     Private Sub ctxtclientcode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtclientcode.KeyDown
         Dim objSearchForm2 As New frmCommonSearch
+        Dim objForm1 As frmCommonSearch = Nothing
         Try
             If strclientcode = "" Then Exit Sub
-            Dim objForm1 As New frmCommonSearch
+            objForm1 = New frmCommonSearch
             ' Under MASTER binding, any key opens the client search. Otherwise only Space is
             ' handled, and it is swallowed.
             If User_Binding = "MASTER" Then
@@ -193,6 +193,9 @@ Partial Public Class frmClientBrokUpdation
 
         Catch ex As Exception
             Call showExceptionMsg(ex, Nothing)
+        Finally
+            objSearchForm2.Dispose()
+            If objForm1 IsNot Nothing Then objForm1.Dispose()
         End Try
     End Sub
 
