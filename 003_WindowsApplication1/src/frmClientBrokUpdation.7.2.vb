@@ -243,12 +243,16 @@ Partial Public Class frmClientBrokUpdation
             Exit Sub
         End If
         If grvwldjobbingbrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
+            If grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("CJOBBINGBROKCODE")) Is Nothing Then
+                Exit Sub
+            End If
             mbCalledFromClient = True
             mbCalledFrombrokslabverify = False
             pcLDFirmcode = CStr(leFirm.EditValue)
             Dim lcjobbcode As String = grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("CJOBBINGBROKCODE")).ToString
             Dim objfrm As New frmDisplayJobBrok(lcjobbcode)
             objfrm.ShowDialog(Me)
+            objfrm.Dispose()
             objfrm = Nothing
         End If
     End Sub

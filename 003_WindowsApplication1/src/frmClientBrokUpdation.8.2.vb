@@ -182,6 +182,9 @@ Partial Public Class frmClientBrokUpdation
             ' This dialog gets the firm code saved on the form, while the delivery grid passes
             ' leFirm's current value.
             pcLDFirmcode = mcfirmcode
+            If grvwextrabrokerage.GetRowCellValue(grvwextrabrokerage.FocusedRowHandle, grvwextrabrokerage.Columns("CEXTRACHARGESCODE")) Is Nothing Then
+                Exit Sub
+            End If
             lccode = grvwextrabrokerage.GetRowCellValue(grvwextrabrokerage.FocusedRowHandle, grvwextrabrokerage.Columns("CEXTRACHARGESCODE")).ToString
             Dim frm As frmLanbeDexExtracharge = New frmLanbeDexExtracharge(lccode)
             Call frm.ShowDialog(Me)
@@ -323,6 +326,9 @@ Partial Public Class frmClientBrokUpdation
         If grvwlddeliverybrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
             pcLDFirmcode = CStr(leFirm.EditValue)
             mbCalledFromClient = True
+            If grvwlddeliverybrokerage.GetRowCellValue(grvwlddeliverybrokerage.FocusedRowHandle, grvwlddeliverybrokerage.Columns("CDELIVERYBROKCODE")) Is Nothing Then
+                Exit Sub
+            End If
             lccode = grvwlddeliverybrokerage.GetRowCellValue(grvwlddeliverybrokerage.FocusedRowHandle, grvwlddeliverybrokerage.Columns("CDELIVERYBROKCODE")).ToString
             ' Any error while building or showing the dialog is passed to CatchOperations.
             Try

@@ -190,14 +190,18 @@ Partial Public Class frmClientBrokUpdation
             Exit Sub
         End If
         If grvwldturnoverbrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
+            If grvwldturnoverbrokerage.GetRowCellValue(grvwldturnoverbrokerage.FocusedRowHandle, grvwldturnoverbrokerage.Columns("CTURNOVERBROKCODE")) Is Nothing Then
+                Exit Sub
+            End If
             ' These shared flags and the firm code are set before frmDisplayTurnover is created
             ' and shown modally.
             mbCalledFromClient = True
             mbCalledFrombrokslabverify = False
             pcLDFirmcode = leFirm.EditValue
             Dim lcturnovercode As String = grvwldturnoverbrokerage.GetRowCellValue(grvwldturnoverbrokerage.FocusedRowHandle, grvwldturnoverbrokerage.Columns("CTURNOVERBROKCODE")).ToString
-            Dim lfrmdisplayturnnover As New frmDisplayTurnover(lcturnovercode)
-            lfrmdisplayturnnover.ShowDialog()
+            Using lfrmdisplayturnnover As New frmDisplayTurnover(lcturnovercode)
+                lfrmdisplayturnnover.ShowDialog()
+            End Using
         End If
 
     End Sub
