@@ -33,7 +33,7 @@ Partial Public Class FrmClientMaster_New
         Dim loconstr As String = String.Empty
         Dim lods As New DataTable
         loconstr = ""
-        ' Any exception below is caught and discarded, so a failure part-way leaves the column
+        ' Any exception below is caught, logged and shown, so a failure part-way leaves the column
         ' with whatever editor it had before the attaching step.
         Try
             Select Case lcoption
@@ -128,7 +128,7 @@ Partial Public Class FrmClientMaster_New
                     ' cell is not being edited.
                     repolecdslholderPan.Mask.MaskType = MaskType.RegEx
                     ' Buttons(0) needs the editor to have at least one button. If it has none, the
-                    ' exception is swallowed and the PAN column keeps its previous editor.
+                    ' exception is caught and the PAN column keeps its previous editor.
                     repolecdslholderPan.Buttons(0).Kind = ButtonPredefines.Left
                     repolecdslholderPan.Mask.UseMaskAsDisplayFormat = True
                     repolecdslholderPan.Mask.EditMask = gcomboFormatPanMask
@@ -395,7 +395,8 @@ Partial Public Class FrmClientMaster_New
 
             End Select
         Catch ex As Exception
-
+            Logger.WriteLog(LogCategory.LogInfo, "showcdslrepository failed for " + lcoption + " : " + ex.ToString())
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
