@@ -56,7 +56,7 @@ Partial Public Class FrmClientMaster_New
                     loUsrCDSLDetails.grconcdslholderdt.DataSource = Nothing
                 End If
             End If
-            ldtstmp.Dispose()
+            If Not ldtstmp Is Nothing Then ldtstmp.Dispose()
             ' This runs whether or not rows were found, and always before the repository editors
             ' are filled.
             setCDSLGrids("ShowCDSLOtherHolderdt")
