@@ -29,15 +29,14 @@ Partial Public Class frmClientReTransmit
                 Return
             End If
             If e.Control Then
-                ' Each letter is also matched at its code plus 32 (R: 82 and 114), which is the
-                ' lowercase character code.
-                If e.KeyValue = Keys.R Or e.KeyValue = Keys.R + 32 Then
+                ' Each letter is matched by its key code, which is the same for either case.
+                If e.KeyCode = Keys.R Then
                     cmdRefresh.PerformClick() : Return
-                ElseIf e.KeyValue = Keys.S Or e.KeyValue = Keys.S + 32 Then
+                ElseIf e.KeyCode = Keys.S Then
                     cmdSave.PerformClick() : Return
-                ElseIf e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32 Then
+                ElseIf e.KeyCode = Keys.E Then
                     cmdExcel.PerformClick() : Return
-                ElseIf e.KeyValue = Keys.X Or e.KeyValue = Keys.X + 32 Then
+                ElseIf e.KeyCode = Keys.X Then
                     cmdExit.PerformClick() : Return
                 End If
             End If
@@ -72,12 +71,12 @@ Partial Public Class frmClientReTransmit
                     End If
                 Next
             End If
-            ' Returning here skips all setup below, so the picker, dates and buttons keep their
-            ' designer state.
-            If lcRole <> "DBA" And lcRole <> "ADMIN" And lcRole <> "CLIENTRETRANMSIT" Then
-                XtraMessageBox.Show("User has no rights to Retransmit", "ZENSATRO - " & Me.Text)
-                Return
-            End If
+        End If
+        ' Returning here skips all setup below, so the picker, dates and buttons keep their
+        ' designer state.
+        If lcRole <> "DBA" And lcRole <> "ADMIN" And lcRole <> "CLIENTRETRANMSIT" Then
+            XtraMessageBox.Show("User has no rights to Retransmit", "ZENSATRO - " & Me.Text)
+            Return
         End If
 
         leAcctType.Enabled = True : leAcctType.Focus()
@@ -96,8 +95,8 @@ Partial Public Class frmClientReTransmit
         cmdRefresh.Enabled = False : cmdSave.Enabled = False
         cmdExcel.Enabled = False
         ' Both dates start at the system date and cannot be edited.
-        ddpfromdt.DateTime = Format(gcSystemdate, "dd/MM/yyyy")
-        ddptodt.DateTime = Format(gcSystemdate, "dd/MM/yyyy")
+        ddpfromdt.DateTime = DateTime.ParseExact(Format(gcSystemdate, "dd/MM/yyyy"), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture)
+        ddptodt.DateTime = DateTime.ParseExact(Format(gcSystemdate, "dd/MM/yyyy"), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture)
         ddpfromdt.Enabled = False : ddptodt.Enabled = False
         ' For this company code, the client code column is captioned "Form Code".
         If gCompanyinfo(16) = "0028" Then

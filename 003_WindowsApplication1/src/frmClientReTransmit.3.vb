@@ -26,15 +26,14 @@ Partial Public Class frmClientReTransmit
                 CloseForm()
             ElseIf e.Control Then
                 Select Case True
-                    ' Both the upper-case key code and the lower-case character code are accepted
-                    ' for each Ctrl shortcut.
-                    Case e.KeyValue = Keys.R Or e.KeyValue = Asc("r")
+                    ' Each Ctrl shortcut is matched by its key code, which is the same for either case.
+                    Case e.KeyValue = Keys.R
                         cmdRefresh.PerformClick()
-                    Case e.KeyValue = Keys.S Or e.KeyValue = Asc("s")
+                    Case e.KeyValue = Keys.S
                         cmdSave.PerformClick()
-                    Case e.KeyValue = Keys.E Or e.KeyValue = Asc("e")
+                    Case e.KeyValue = Keys.E
                         cmdExcel.PerformClick()
-                    Case e.KeyValue = Keys.X Or e.KeyValue = Asc("x")
+                    Case e.KeyValue = Keys.X
                         cmdExit.PerformClick()
                 End Select
             End If
