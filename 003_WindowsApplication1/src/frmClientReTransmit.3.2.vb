@@ -269,11 +269,13 @@ Partial Public Class frmClientReTransmit
     End Sub
 
     ''' <summary>
-    ''' The row handle is used directly as an index into moClientReTransmit. This holds only while
-    ''' the view's row order and count match the table's.
+    ''' The row handle is resolved to its data row through the view, so sorting and filtering
+    ''' keep the style on the right row. Rows with no data row are left unstyled.
     ''' </summary>
     Private Sub grVwReTransmit_RowCellStyle(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs)
-        If moClientReTransmit.Rows(e.RowHandle)("NSELECTED") = 1 Then
+        Dim loRow As System.Data.DataRow = grVwReTransmit.GetDataRow(e.RowHandle)
+        If loRow Is Nothing Then Exit Sub
+        If loRow("NSELECTED") = 1 Then
             e.Appearance.ForeColor = Color.Black
             e.Appearance.BackColor = Color.Yellow
         End If

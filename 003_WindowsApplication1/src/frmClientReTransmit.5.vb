@@ -17,8 +17,11 @@ Partial Public Class frmClientReTransmit
                 e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs _
             )
 
-        ' The row handle indexes dt directly, so grid rows must stay in table row order.
-        If dt.Rows(e.RowHandle).Item("MAAS") = 1 Then
+        ' The row handle is resolved to its data row through the view, so sorting and filtering
+        ' keep the style on the right row. Rows with no data row are left unstyled.
+        Dim loRow As System.Data.DataRow = CType(sender, DevExpress.XtraGrid.Views.Grid.GridView).GetDataRow(e.RowHandle)
+        If loRow Is Nothing Then Exit Sub
+        If loRow.Item("MAAS") = 1 Then
             e.Appearance.ForeColor = Color.Black
             e.Appearance.BackColor = Color.Yellow
         End If
