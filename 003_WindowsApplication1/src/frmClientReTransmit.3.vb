@@ -100,9 +100,9 @@ Partial Public Class frmClientReTransmit
             .NullText = CStr(CDec(0))
         End With
         cmdRefresh.Enabled = False : cmdSave.Enabled = False : cmdExcel.Enabled = False
-        ' Formatting to a day-month-year string and assigning it back drops the time of day.
-        ddpfromdt.DateTime = Format(Pub_sysdate, "dd/MM/yyyy")
-        ddptodt.DateTime = Format(Pub_sysdate, "dd/MM/yyyy")
+        ' Taking only the date part drops the time of day.
+        ddpfromdt.DateTime = CDate(Pub_sysdate).Date
+        ddptodt.DateTime = CDate(Pub_sysdate).Date
         ddpfromdt.Enabled = False : ddptodt.Enabled = False
         ' When right 16 is "Y", the caption of the check column is cleared.
         If Pub_azFormRights(16) = "Y" Then grVwReTransmit.Columns("CCHK1").Caption = ""
