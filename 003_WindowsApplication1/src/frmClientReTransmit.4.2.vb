@@ -183,9 +183,6 @@ Partial Public Class frmClientReTransmit
                                 File.Copy(lcsourcefiledir, lcshortfilename)
                                 ' File number 1 is reused for each open, so every FileOpen must be
                                 ' closed before the next one.
-                                FileOpen(1, lcshortfilename, OpenMode.Append)
-                                Print(1, ",,,")
-                                FileClose(1)
                                 loFileSize = FileSize(lcshortfilename)
                                 If loFileSize > 0 Then
                                     FileOpen(1, lcshortfilename, OpenMode.Append)
@@ -340,6 +337,7 @@ Partial Public Class frmClientReTransmit
                     End If
                 End If
             Case "BoCdslpoaSignature"
+                picPOASignature.DataBindings.Clear()
                 lcsql = lcsql & ""
                 lcsql = lcsql & "SELECT cpoainternalrefid, pscannedimage,cSignscanned "
                 lcsql = lcsql & "From tblcdslpoamultiplesigns "
