@@ -12,9 +12,8 @@ Partial Public Class frmClientReTransmit
         Dim lcCMain As String
         Dim lcC As String
 
-        ' Only a text of exactly one space counts as no selection. Under Option Compare Text this
-        ' comparison ignores case.
-        If leAcctType.Text = " " Then
+        ' Empty text counts as no selection.
+        If leAcctType.Text = "" Then
             XtraMessageBox.Show("Please Select Account Type", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
             leAcctType.Enabled = True
             leAcctType.Focus()
@@ -193,7 +192,7 @@ Partial Public Class frmClientReTransmit
                     XtraTabPage1.PageEnabled = True
                     XtraTabPage2.PageEnabled = False
                     XtraTabPage3.PageEnabled = False
-                    XtraTabControl1.FirstVisiblePageIndex = 1
+                    XtraTabControl1.FirstVisiblePageIndex = 0
                     Call ShowLdrecord()
                     ' These flags record which targets apply to the rows just loaded. They are set
                     ' only on a successful load.
@@ -204,7 +203,7 @@ Partial Public Class frmClientReTransmit
                     XtraTabPage1.PageEnabled = False
                     XtraTabPage2.PageEnabled = True
                     XtraTabPage3.PageEnabled = False
-                    XtraTabControl1.FirstVisiblePageIndex = 2
+                    XtraTabControl1.FirstVisiblePageIndex = 1
                     Call ShowCdslrecord()
                     mcLDconn = "N"
                     mcCDSLconn = "Y"

@@ -8,7 +8,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmClientReTransmit
 
     Private Sub cmdRefresh_Click(sender As Object, e As EventArgs) Handles cmdRefresh.Click
-        If leAcctType.Text = "'" Then
+        If leAcctType.Text = "" Then
             Dim dlgresult As DialogResult
             dlgresult = XtraMessageBox.Show("Please select the Account Type.", "CCM - " & Me.Text, MessageBoxButtons.OK)
             leAcctType.Enabled = True
@@ -162,7 +162,7 @@ Partial Public Class frmClientReTransmit
                         XtraTabPage1.PageEnabled = True
                         XtraTabPage2.PageEnabled = False
                         XtraTabPage3.PageEnabled = False
-                        XtraTabControl1.FirstVisiblePageIndex = 1
+                        XtraTabControl1.FirstVisiblePageIndex = 0
                         LoadPage1Data()
                         GL_ACCEPT_SINGLE = "1"
                         GL_ACCEPT_MULTI = "0"
@@ -171,7 +171,7 @@ Partial Public Class frmClientReTransmit
                         XtraTabPage1.PageEnabled = False
                         XtraTabPage2.PageEnabled = True
                         XtraTabPage3.PageEnabled = False
-                        XtraTabControl1.FirstVisiblePageIndex = 2
+                        XtraTabControl1.FirstVisiblePageIndex = 1
                         LoadPage2Data()
                         GL_ACCEPT_SINGLE = "0"
                         GL_ACCEPT_MULTI = "1"
