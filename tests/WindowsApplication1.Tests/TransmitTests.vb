@@ -139,6 +139,24 @@ Public Class TransmitTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Retransmit's refresh for NSDL clients fills the NSDL tab too: its query names the NSDL look-ups by the aliases it
+    ''' gives them over the link.
+    ''' </summary>
+    <Fact>
+    Public Sub RetransmitRefreshOfNsdlClientsFillsTheNsdlTab()
+        Dim opened = OtherMastersTests.Opened("mnuClientRetransmit", "frmClientReTransmit")
+        Dim screen = opened.Screen
+        Try
+            ChooseAccountType(screen, 4)
+            Dim shown = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
+            Assert.True(Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwReTransmit").LocateByValue("CCLIENTCODE", "NS1416") >= 0)
+            Assert.True(Member(Of DevExpress.XtraGrid.GridControl)(screen, "GrConLDNSDL").DataSource IsNot Nothing, String.Join(" | ", shown))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>Edit Client Code: an active client's code is changed to the new one typed; on a Branch login through the service's host.</summary>
     <Theory>
     <InlineData(False)>
