@@ -29,17 +29,18 @@ Partial Public Class frmClientReTransmit
             transactionrecpannosave = "ESTAMP"
 
             Call ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.ReTransmit, My.Forms.frmMain.mnuClientRetransmit)
-            Dim objWriter As New System.IO.StreamWriter(CommonVariables.Logpath & "\" + filenamrr, False, Encoding.Default)
+            Using objWriter As New System.IO.StreamWriter(CommonVariables.Logpath & "\" + filenamrr, False, Encoding.Default)
             Dim stl As String = ""
             For i As Integer = 0 To dtClientDataIssueextracts.Rows.Count - 1
                 stl = ""
                 For j As Integer = 0 To dtClientDataIssueextracts.Columns.Count - 1
-                    stl = stl & dtClientDataIssueextracts.Rows(i).Item(j).ToString.Trim.Replace("", "") & ""
+                    stl = stl & Replace(dtClientDataIssueextracts.Rows(i).Item(j).ToString.Trim, "", "") & ""
                 Next
                 objWriter.WriteLine(stl)
                 stl = ""
             Next
             objWriter.Close()
+            End Using
             Dim iChoice As String
 
             If CopyIssueExtractToAnotherSystem(CommonVariables.Logpath, "\" + filenamrr) = False Then
@@ -140,9 +141,6 @@ Partial Public Class frmClientReTransmit
                                         demopath = "C:\CCMTemp\" + fileinfo
                                         If File.Exists(demopath) Then Kill(demopath)
                                         File.Copy(templat, demopath)
-                                        FileOpen(1, demopath, OpenMode.Append)
-                                        Print(1, "EOF")
-                                        FileClose(1)
                                         imagecopystatus = CLng(GetFileSize(demopath))
                                         If imagecopystatus > 0 Then
                                             FileOpen(1, demopath, OpenMode.Append)
