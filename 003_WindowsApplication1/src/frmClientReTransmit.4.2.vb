@@ -288,10 +288,11 @@ Partial Public Class frmClientReTransmit
         Dim lcopsql As String = ""
         Dim lcsql As String = ""
         ' The CDSL picture is data-bound, so its binding is removed before a new one is added. The
-        ' other two are only blanked here.
+        ' other two are only blanked here, except that the NSDL load keeps the POA picture that
+        ' the call before it loaded.
         picCDSLBoSignature.DataBindings.Clear()
         picNSDLBoSignature.Image = Nothing
-        picPOASignature.Image = Nothing
+        If lcOption <> "BoNsdlSignature" Then picPOASignature.Image = Nothing
         Select Case lcOption
             Case "BoCdslSignature"
 

@@ -33,8 +33,6 @@ Partial Public Class frmClientReTransmit
         Dim strTemp As String = ""
         Dim strSql As String = ""
         picCDSLBoSignature.DataBindings.Clear()
-        picNSDLBoSignature.Image = Nothing
-        picPOASignature.Image = Nothing
         Dim dtCDSL, dtNSDL, dtPOA As DataTable
         Select Case strSignType
             Case ""
@@ -70,6 +68,7 @@ Partial Public Class frmClientReTransmit
             Case ""
                 If modGeneral.gNSDLStatus = "" Then
                     picNSDLBoSignature.DataBindings.Clear()
+                    picNSDLBoSignature.Image = Nothing
                     strSql = ""
                     strSql &= ""
                     strSql &= ""
@@ -94,6 +93,7 @@ Partial Public Class frmClientReTransmit
                 End If
             Case ""
                 picPOASignature.DataBindings.Clear()
+                picPOASignature.Image = Nothing
                 strSql &= ""
                 strSql &= ""
                 strSql &= ""
@@ -209,7 +209,11 @@ Partial Public Class frmClientReTransmit
         LDBOTable = modGeneral.GetDataTable(strSql, modGeneral.gDBType)
         ' The grid is bound to the table's DefaultView, so sorting and filtering done through the
         ' view leave the rows of LDBOTable unchanged.
-        GrConLDBackOffice.DataSource = LDBOTable.DefaultView
+        If LDBOTable IsNot Nothing Then
+            GrConLDBackOffice.DataSource = LDBOTable.DefaultView
+        Else
+            GrConLDBackOffice.DataSource = Nothing
+        End If
         ' Editing is turned off after binding, and FormatGrid runs last so that it sees the loaded
         ' columns.
         GrVwLDBackOffice.OptionsBehavior.Editable = False
