@@ -198,7 +198,7 @@ Partial Public Class frmClientReTransmit
     Private Sub ctxtMaker_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ctxtMaker.KeyDown
         Try
             If e.KeyCode = Keys.F2 Then
-                Dim loHelp As New frmCommonSearch
+                Using loHelp As New frmCommonSearch
                 Dim lcSql1 As String
                 lcSql1 = ""
                 lcSql1 = ""
@@ -226,6 +226,7 @@ Partial Public Class frmClientReTransmit
                     lcPickedStrArr = Split(loHelp.pcSearchRetString, "¥")
                     Me.ctxtMaker.Text = lcPickedStrArr(0).Trim
                 End If
+                End Using
             End If
         Catch ex As System.Exception
             ' Errors from the search form are handled here instead of escaping the key handler.

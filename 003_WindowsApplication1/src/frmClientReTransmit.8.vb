@@ -33,8 +33,8 @@ Partial Public Class frmClientReTransmit
         access &= "   and ((LDSTATUSTAB.OS_PRN_COMP+LDSTATUSTAB.OS_PRN_GST)='0' OR LDSTATUSTAB.OS_NRM_COMP='0') " & vbCrLf
         access &= " AND SUBSTR((CASE WHEN NVL(LDSTATUSTAB.OS_NET_EXCPAY,0)=0 THEN A2.ldad_lstoutbal ELSE OS_NET_EXCPAY END ),1,1) !='-' and " & vbCrLf
         access &= "               LDCCMETAUSRTAB.lenrchlst_flwstaind='2' and CCMUSERTAB.ccm_symbid=LDCCMETAUSRTAB.lenrchlst_symbid " & vbCrLf
-        access &= "   and TO_DATE(TO_CHAR(LDCCMETAUSRTAB.lenrchlst_rectimdat,'DD-MM-YYYY'),'DD-MM-YYYY') "
         If ddpfromdt.Text <> "" And ddptodt.Text <> "" Then
+            access &= "   and TO_DATE(TO_CHAR(LDCCMETAUSRTAB.lenrchlst_rectimdat,'DD-MM-YYYY'),'DD-MM-YYYY') "
             access &= "   BETWEEN to_date('" & ddpfromdt.Text.Replace("'", "''") & "', 'DD/MM/RRRR')"
             access &= " and to_date('" & ddptodt.Text.Replace("'", "''") & "', 'DD/MM/RRRR')"
         End If
@@ -78,8 +78,8 @@ Partial Public Class frmClientReTransmit
         access &= "   and LDCCMETAUSRTAB.lenrchlst_flwstaind='2' and  LDCCMETAUSRTAB.lenrchlst_rectimdat=A4.ldc_creattim " & vbCrLf
         access &= " AND SUBSTR((CASE WHEN NVL(LDSTATUSTAB.OS_NET_EXCPAY,0)=0 THEN A2.ldad_lstoutbal ELSE OS_NET_EXCPAY END ),1,1) ='-' and " & vbCrLf
         access &= "               LDCCMETAUSRTAB.lenrchlst_flwstaind='2' and CCMUSERTAB.ccm_symbid=LDCCMETAUSRTAB.lenrchlst_symbid " & vbCrLf
-        access &= "   and TO_DATE(TO_CHAR(LDCCMETAUSRTAB.lenrchlst_rectimdat,'DD-MM-YYYY'),'DD-MM-YYYY') "
         If ddpfromdt.Text <> "" And ddptodt.Text <> "" Then
+            access &= "   and TO_DATE(TO_CHAR(LDCCMETAUSRTAB.lenrchlst_rectimdat,'DD-MM-YYYY'),'DD-MM-YYYY') "
             access &= "   BETWEEN to_date('" & ddpfromdt.Text.Replace("'", "''") & "', 'DD/MM/RRRR')"
             access &= " and to_date('" & ddptodt.Text.Replace("'", "''") & "', 'DD/MM/RRRR')"
         End If
@@ -149,7 +149,7 @@ Partial Public Class frmClientReTransmit
     Private Sub ctxtMaker_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtMaker.KeyDown
         Try
             If e.KeyCode = Keys.F2 Then
-                Dim grdsrch As New frmCommonSearch()
+                Using grdsrch As New frmCommonSearch()
                 Dim searchsql As String = ""
 
                 searchsql = ""
@@ -180,6 +180,7 @@ Partial Public Class frmClientReTransmit
                     x = Split(grdsrch.pcSearchRetString, "@#")
                     ctxtMaker.Text = x(0).Trim()
                 End If
+                End Using
             End If
 
         Catch ex As Exception
