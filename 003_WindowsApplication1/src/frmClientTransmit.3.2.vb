@@ -187,7 +187,7 @@ Partial Public Class frmClientTransmit
                 XtraTabPage1.PageEnabled = True
                 XtraTabPage2.PageEnabled = False
                 XtraTabPage3.PageEnabled = False
-                XtraTabControl1.FirstVisiblePageIndex = 1
+                XtraTabControl1.FirstVisiblePageIndex = 0
                 ShowLdRecords()
                 mcLDconn = "Y"
                 mcCDSLconn = "N"
@@ -196,7 +196,7 @@ Partial Public Class frmClientTransmit
                 XtraTabPage1.PageEnabled = False
                 XtraTabPage2.PageEnabled = True
                 XtraTabPage3.PageEnabled = False
-                XtraTabControl1.FirstVisiblePageIndex = 2
+                XtraTabControl1.FirstVisiblePageIndex = 1
                 ShowCDSLRecords()
                 mcLDconn = "N"
                 mcCDSLconn = "Y"

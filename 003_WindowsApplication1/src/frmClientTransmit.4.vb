@@ -202,7 +202,7 @@ Partial Public Class frmClientTransmit
                 XtraTabPage1.PageEnabled = True
                 XtraTabPage2.PageEnabled = False
                 XtraTabPage3.PageEnabled = False
-                XtraTabControl1.FirstVisiblePageIndex = 1
+                XtraTabControl1.FirstVisiblePageIndex = 0
                 LoadPropertyReg()
                 sPropertyTab = "Y"
                 sJuridicalTab = "N"
@@ -211,7 +211,7 @@ Partial Public Class frmClientTransmit
                 XtraTabPage1.PageEnabled = False
                 XtraTabPage2.PageEnabled = True
                 XtraTabPage3.PageEnabled = False
-                XtraTabControl1.FirstVisiblePageIndex = 2
+                XtraTabControl1.FirstVisiblePageIndex = 1
                 LoadJuridical()
                 sPropertyTab = "N"
                 sJuridicalTab = "Y"
