@@ -28,11 +28,11 @@ Partial Public Class frmClientTransmit
             If e.KeyCode = Keys.Escape Then
                 Clearform()
             ElseIf e.Control = True Then
-                If e.KeyValue = Asc("R") Or e.KeyValue = Asc("r") Then
+                If e.KeyValue = Asc("R") Then
                     cmdRefresh.PerformClick()
-                ElseIf e.KeyValue = Asc("S") Or e.KeyValue = Asc("s") Then
+                ElseIf e.KeyValue = Asc("S") Then
                     cmdSave.PerformClick()
-                ElseIf e.KeyValue = Asc("E") Or e.KeyValue = Asc("e") Then
+                ElseIf e.KeyValue = Asc("E") Then
                     cmdExcel.PerformClick()
                 ElseIf e.KeyCode = Keys.X Then
                     cmdExit.PerformClick()

@@ -37,16 +37,16 @@ Partial Public Class frmClientTransmit
 
             ' Each shortcut returns after its match, so one keystroke triggers at most one button.
             If e.Control Then
-                If (e.KeyValue = Keys.R Or e.KeyValue = 114) Then
+                If (e.KeyValue = Keys.R) Then
                     cmdRefresh.PerformClick()
                     Return
                 End If
-                If (e.KeyValue = Keys.S Or e.KeyValue = 115) Then
+                If (e.KeyValue = Keys.S) Then
                     cmdSave.PerformClick()
                     Return
                 End If
 
-                If (e.KeyValue = Keys.E Or e.KeyValue = 101) Then
+                If (e.KeyValue = Keys.E) Then
                     cmdExcel.PerformClick()
                     Return
                 End If
@@ -117,7 +117,7 @@ Partial Public Class frmClientTransmit
         ' "0.7055475", and it is new on each call.
         If COMMONUTIL = "OiCrypto" Then
             randomkey = Rnd()
-            Str_sql_ccode_detl = Str_sql_ccode_detl & " and vc_filekey ='" & randomkey
+            Str_sql_ccode_detl = Str_sql_ccode_detl & " and vc_filekey ='" & randomkey & "'"
             ' The plain query is logged before encryption and the encrypted form after.
             Logger.WriteLog(LogCategory.Appstartup, "Acc Number: " + Str_sql_ccode_detl)
             Str_sql_ccode_detl = CommonCryptoEngine.EncryptSql(Str_sql_ccode_detl, "0")
