@@ -14,7 +14,8 @@ Partial Public Class frmClientTransmit
         Dim Ebdt As String, item As Integer, exportdirectory As String
         Dim Ldt As String, cacforjvimport As String
         Dim filetrasnferpath As String
-        Dim Objwriter As IO.StreamWriter
+        Dim Objwriter As IO.StreamWriter = Nothing
+        Dim lDoneRows As New Collections.Generic.List(Of Integer)
         Dim Convert As String
         Dim Cerror As String
         Dim clvalue As String = ""
@@ -188,9 +189,9 @@ Partial Public Class frmClientTransmit
                                 ' the only one that clears the client from the list and deletes
                                 ' its files.
                                 Cerror = LD_ExecProcedure("ZENSATRO.SP_CCMTOLDJVIMPORT", lxmlTitles, gcUserId, gcUserPass, gcDataString(0), 1)
-                                DevExpress.XtraEditors.XtraMessageBox.Show(Cerror(2) & " for firm " & Ldt, "ZENSATRO - " & Me.Text)
+                                DevExpress.XtraEditors.XtraMessageBox.Show(Mid(Cerror, 3) & " for firm " & Ldt, "ZENSATRO - " & Me.Text)
                                 If Cerror.ToString.Substring(0, 2) = "99" Then
-                                    grVwTransmit.DeleteRow(rowj)
+                                    If Not lDoneRows.Contains(rowj) Then lDoneRows.Add(rowj)
                                     Kill(filePath2)
                                     Kill(filepath)
                                 End If
@@ -202,6 +203,11 @@ Partial Public Class frmClientTransmit
         Catch ex As Exception
             CatchOperations(ex, Me)
             Exit Sub
+        Finally
+            If Objwriter IsNot Nothing Then Objwriter.Close()
+            For rowj = lDoneRows.Count - 1 To 0 Step -1
+                grVwTransmit.DeleteRow(lDoneRows(rowj))
+            Next
         End Try
 
     End Sub
