@@ -12,9 +12,8 @@ Partial Public Class frmClientTransmit
     ''' keeps only clients with CCLIENTSTATUS 'V' and CRESTRICTTRANSMIT 'N'.
     ''' </summary>
     Private Sub cmdRefresh_Click(sender As Object, e As EventArgs) Handles cmdRefresh.Click
-        ' Only a Text of exactly one space counts as no selection; an empty string passes this
-        ' check.
-        If leAcctType.Text = " " Then
+        ' An empty Text counts as no selection.
+        If leAcctType.Text = "" Then
             XtraMessageBox.Show("Please Select Account Type", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
             leAcctType.Enabled = True
             leAcctType.Focus()

@@ -29,7 +29,7 @@ Partial Public Class frmClientTransmit
     End Function
 
     Private Sub cmdRefresh_Click(sender As Object, e As EventArgs) Handles cmdRefresh.Click
-        If leAcctType.Text = "'" Then
+        If leAcctType.Text = "" OrElse leAcctType.ItemIndex < 0 Then
             Dim dlg = XtraMessageBox.Show("Please select the Account Description from the dropdown list before clicking the Submit button!", "CCM - " & Text, MessageBoxButtons.OK)
             leAcctType.Enabled = True
             leAcctType.Focus()
