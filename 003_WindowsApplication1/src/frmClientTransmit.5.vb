@@ -72,6 +72,7 @@ Partial Public Class frmClientTransmit
         Dim str12 As String = ""
         For i As Integer = 0 To grVwTransmit.RowCount - 1 Step 1
             str12 = ""
+            If grVwTransmit.GetRowCellValue(i, "CHECK") <> 1 Then Continue For
             ' "A" marks a record already sent, as set after a successful run. One such row aborts
             ' the whole file. The writer is closed first so the handle is released, and nothing is
             ' copied or run.
@@ -202,7 +203,7 @@ Partial Public Class frmClientTransmit
                                 ' Dir() with no arguments continues the *.MSG search started above
                                 ' and returns "" when no files are left.
                                 Do While strTmp <> ""
-                                    strPolFileName = strDataTrans & strTmp
+                                    strPolFileName = strDataTrans & "\" & strTmp
                                     strPolTmpFileName = strHost & "\Message\" & strTmp
                                     strLogFileName = "C:\Temp\" & strTmp
                                     ' File.Copy without overwrite throws if the target exists, so
@@ -211,9 +212,6 @@ Partial Public Class frmClientTransmit
                                     File.Copy(strPolFileName, strLogFileName)
                                     ' File number 1 is closed after each write, so it is free on
                                     ' the next pass.
-                                    FileOpen(1, strLogFileName, OpenMode.Append)
-                                    Print(1, "END")
-                                    FileClose(1)
                                     intFileSize = GetFileSize(strLogFileName)
                                     If intFileSize > 0 Then
                                         FileOpen(1, strLogFileName, OpenMode.Append)
