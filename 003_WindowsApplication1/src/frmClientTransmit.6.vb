@@ -163,13 +163,14 @@ Partial Public Class frmClientTransmit
         Dim i As Integer = 0
         ' With no rows there is nothing to mark, so the box is forced back to unchecked.
         If grVwTransmit.RowCount = 0 Then
+            If Not nchkTransmitAll.Checked Then Exit Sub
             Dim drg As System.Windows.Forms.DialogResult = XtraMessageBox.Show("No records found.", "CCM : " & Text, System.Windows.Forms.MessageBoxButtons.OK)
 
             nchkTransmitAll.Checked = False
             Exit Sub
         Else
-            ' mncount is reset on every state change, and only the clearing branch increments it.
-            ' Checking all leaves the label at 0, while clearing 25 rows shows "Records
+            ' mncount is reset on every state change, and only the marking branch increments it.
+            ' Clearing all leaves the label at 0, while marking 25 rows shows "Records
             ' Transmitted : 25".
             mncount = 0
 
@@ -183,13 +184,13 @@ Partial Public Class frmClientTransmit
                         ' Sys_dttm is stored as text, not a date: a two-digit day, the month
                         ' abbreviation of the current culture, and a two-digit year.
                         .SetRowCellValue(i, "Sys_dttm", Format(Now, "dd-MMM-yy"))
+                        mncount += 1
                     Next i
                 Else
                     For i = 0 To .RowCount - 1
                         .SetRowCellValue(i, "Transmit", 0)
                         .SetRowCellValue(i, "Transmission_status", "")
                         .SetRowCellValue(i, "Sys_dttm", "")
-                        mncount += 1
                     Next
                 End If
             End With
