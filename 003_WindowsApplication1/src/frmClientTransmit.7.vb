@@ -35,11 +35,11 @@ Partial Public Class frmClientTransmit
 
         Dim dta, dtndsl, dtpoa As DataTable
 
-        ' These resets run for every indicator, so each later call in a sequence clears the images
-        ' and CDSL binding left by earlier calls.
+        ' These resets run for every indicator, except that Second keeps the POA picture, so each
+        ' later call in a sequence clears the other images and CDSL binding left by earlier calls.
         picCDSLBoSignature.DataBindings.Clear()
         picNSDLBoSignature.Image = Nothing
-        picPOASignature.Image = Nothing
+        If strHolderIndicator <> "Second" Then picPOASignature.Image = Nothing
 
         Select Case strHolderIndicator
             Case "First"
