@@ -31,6 +31,7 @@ Partial Public Class frmClientTransmit
         Dim lsdes As String = ""
         Dim ltDt As DataTable
         Dim J As Integer = 0
+        Dim lbBorrar As Boolean = False
 
 
         ' If the first row's key is blank, there is nothing to send, so a message is shown and the
@@ -72,10 +73,12 @@ Partial Public Class frmClientTransmit
             lsNombreSO = Environ("UserName")
             sRutaRemot = lsNombreSO & "\Recibidos\"
             For i = 0 To Me.grVwTransmit.RowCount - 1
+                If i >= Me.grVwTransmit.RowCount Then Exit For
                 ' The first blank key ends the scan, so rows after it are never sent.
                 If grVwTransmit.GetRowCellValue(i, grVwTransmit.Columns(0).FieldName).ToString.Trim = "" Then Exit For
                 If grVwTransmit.GetRowCellValue(i, CCHK1) = 1 Then
                     pcFileOri = ""
+                    lbBorrar = False
                     ltDt = Nothing
                     ' IORDEN must convert to Integer; a non-numeric value throws and ends the
                     ' whole send in the Catch.
@@ -129,8 +132,8 @@ Partial Public Class frmClientTransmit
                             For J = 0 To ltDt.Rows.Count - 1
                                 empCode = ltDt.Rows(J)("Hosp").ToString.Trim
                                 Archivo = ltDt.Rows(J)("ARchivo1").ToString.Trim
-                                Dim rutaEnvio_BK As String = "\" & ltDt.Rows(J)("LTHABIT").ToString.Trim & Archivo & ".OUT"
-                                lsdes = LSEMPRESA_DATOS & "\" & ltDt.Rows(J)("LTHABIT").ToString.Trim & Archivo & ".OUT"
+                                Dim rutaEnvio_BK As String = "\" & Me.grVwTransmit.GetRowCellValue(i, "LTHABIT").ToString.Trim & Archivo & ".OUT"
+                                lsdes = LSEMPRESA_DATOS & "\" & Me.grVwTransmit.GetRowCellValue(i, "LTHABIT").ToString.Trim & Archivo & ".OUT"
                                 pcFileOri = LSEMPRESA_DATOS & "\" & Me.grVwTransmit.GetRowCellValue(i, "LTHABIT").ToString.Trim & Archivo & ".OUT"
 
                                 If System.IO.File.Exists(pcFileOri) Then Kill(pcFileOri)
@@ -166,12 +169,13 @@ Partial Public Class frmClientTransmit
                                 ' False overwrites any existing file. Encoding.Default writes in
                                 ' the system ANSI code page.
                                 Dim wr As New IO.StreamWriter(LSEMPRESA_DATOS & "" & rutaEnvio_BK, False, System.Text.Encoding.Default)
+                                Try
                                 Dim lins As String = ""
                                 ' The code is padded to 5 characters and the order number to 7
                                 ' digits. For example, "AB" and 42 give "\AB   0000042 ". A code
                                 ' longer than 5 characters is not cut.
                                 lins = lins & "\" & empCode.PadRight(5, " "c) & IGe.ToString.PadLeft(7, "0"c) & " "
-                                lins = lins & ltDt.Rows(J)("TNANEXOADIC") + " "
+                                lins = lins & ltDt.Rows(J)("Archivo2") + " "
                                 lins = lins & ltDt.Rows(J)("CodHosp").ToString.Trim & " "
                                 lins = lins & ""
                                 lins = lins & " "
@@ -188,7 +192,7 @@ Partial Public Class frmClientTransmit
                                 ' replaces the user name.
                                 lins = ""
                                 lins = lins & "\" & empCode.PadRight(5, " "c) & IGe.ToString.PadLeft(7, "0"c) & " "
-                                lins = lins & ltDt.Rows(J)("TNANEXOADIC") + " "
+                                lins = lins & ltDt.Rows(J)("Archivo2") + " "
                                 lins = lins & ltDt.Rows(J)("CodHosp").ToString.Trim & " "
                                 lins = lins & ""
                                 lins = lins & " "
@@ -200,9 +204,11 @@ Partial Public Class frmClientTransmit
                                 lins = lins & UCase(ltDt.Rows(J)("LNumTrans").ToString) & " "
                                 lins = lins & "   "
                                 wr.WriteLine(lins)
+                                Finally
                                 ' Close flushes the writer, so the file is complete before it is
                                 ' copied and moved.
                                 wr.Close()
+                                End Try
                                 pcFileOri = lsdes
                                 pcFile = sRutaRemot & "" & Me.grVwTransmit.GetRowCellValue(i, "LTHABIT").ToString.Trim & Archivo & ".OUT"
 
@@ -233,16 +239,20 @@ Partial Public Class frmClientTransmit
                                     .Add("L_SUSUARIO" & lsalm)
                                 End With
                                 Mensaje = clsLd.Ten.Fs_Crea_Sql("select * from dual", N_Pcob, pc_Host_name, pc_Host_Puerto, pc_Host_Bd(0), 1L)
-                                XtraMessageBox.Show(Mensaje(2) & vbCrLf & " Código de Empresa : " & Archivo, MENSAJE_5336 & Me.Text)
+                                XtraMessageBox.Show(Mid(Mensaje, 3) & vbCrLf & " Código de Empresa : " & Archivo, MENSAJE_5336 & Me.Text)
                                 ' Under Option Compare Text, "ok" also counts as success. A reply
                                 ' shorter than two characters throws and is reported by P_Error.
                                 If Mensaje.ToString().Substring(0, 2) = "OK" Then
-                                    grVwTransmit.DeleteRow(i)
+                                    lbBorrar = True
                                     Kill(pcFile)
                                     Kill(pcFileOri)
                                 End If
                             Next
                         End If
+                    End If
+                    If lbBorrar Then
+                        grVwTransmit.DeleteRow(i)
+                        i -= 1
                     End If
                 End If
             Next i
