@@ -260,6 +260,7 @@ Partial Public Class frmClientTransmit
             pnAccounttype = leAcctType.EditValue
             ldFrmClientMaster = New FrmClientMaster_New
             ldFrmClientMaster.ShowDialog(Me)
+            ldFrmClientMaster.Dispose()
         End If
 
     End Sub

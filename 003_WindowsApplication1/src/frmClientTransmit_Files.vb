@@ -41,9 +41,10 @@ Partial Public Class frmClientTransmit
             g_RptFormula = grVwTransmit.GetRowCellValue(grVwTransmit.FocusedRowHandle, "DOCTYPE").ToString.Trim
             AppId = leAcctType.EditValue
 
-            Dim frmReview As New FrmClientMaster_New
-            ' Modal, so this handler waits until the review dialog closes.
-            frmReview.ShowDialog(Me)
+            Using frmReview As New FrmClientMaster_New
+                ' Modal, so this handler waits until the review dialog closes.
+                frmReview.ShowDialog(Me)
+            End Using
         End If
     End Sub
 End Class
