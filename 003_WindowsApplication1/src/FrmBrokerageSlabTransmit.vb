@@ -734,13 +734,13 @@ Public Class FrmBrokerageSlabTransmit
             ElseIf e.Control = True Then
 
                 Select Case True
-                    Case e.KeyValue = Keys.R Or e.KeyValue = 114
+                    Case e.KeyValue = Keys.R
                         cmdRefresh.PerformClick()
                         Exit Sub
-                    Case e.KeyValue = Keys.S Or e.KeyValue = 115
+                    Case e.KeyValue = Keys.S
                         cmdSave.PerformClick()
                         Exit Sub
-                    Case e.KeyValue = Keys.E Or e.KeyValue = 101
+                    Case e.KeyValue = Keys.E
                         cmdExcel.PerformClick()
                         Exit Sub
                     Case e.KeyCode = Keys.X

@@ -34,15 +34,13 @@ Public Class FrmBrokerageSlabverify
                 ' Escape asks for confirmation before clearing the grid and counts.
                 Call Clearform()
             ElseIf e.Control = True Then
-                ' KeyValue is also compared with the letter's code plus 32, which is its
-                ' lower-case character code.
-                If e.KeyValue = Keys.R Or e.KeyValue = Keys.R + 32 Then
+                If e.KeyValue = Keys.R Then
                     cmdRefresh.PerformClick()
-                ElseIf e.KeyValue = Keys.S Or e.KeyValue = Keys.S + 32 Then
+                ElseIf e.KeyValue = Keys.S Then
                     cmdSave.PerformClick()
-                ElseIf e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32 Then
+                ElseIf e.KeyValue = Keys.E Then
                     cmdExcel.PerformClick()
-                ElseIf e.KeyValue = Keys.X Or e.KeyValue = Keys.X + 32 Then
+                ElseIf e.KeyValue = Keys.X Then
                     cmdExit.PerformClick()
                 End If
             End If

@@ -40,16 +40,15 @@ Public Class FrmBrokerageSlabverify
             If e.KeyCode = Keys.Escape Then
                 Call FrmBrokerageSlabverify_Cancel()
             ElseIf (e.Control = True) Then
-                ' KeyValue for a letter key is its uppercase code. The +32 also accepts the
-                ' lowercase code, e.g. Keys.R is 82 and 82 + 32 = 114. The designer sets
+                ' KeyValue for a letter key is its uppercase code. The designer sets
                 ' KeyPreview so these keys reach the form before the focused control.
-                If e.KeyValue = Keys.R Or e.KeyValue = Keys.R + 32 Then
+                If e.KeyValue = Keys.R Then
                     Call cmdRefresh.PerformClick()
-                ElseIf e.KeyValue = Keys.S Or e.KeyValue = Keys.S + 32 Then
+                ElseIf e.KeyValue = Keys.S Then
                     Call cmdSave.PerformClick()
-                ElseIf e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32 Then
+                ElseIf e.KeyValue = Keys.E Then
                     Call cmdExcel.PerformClick()
-                ElseIf e.KeyValue = Keys.X Or e.KeyValue = Keys.X + 32 Then
+                ElseIf e.KeyValue = Keys.X Then
                     Call cmdExit.PerformClick()
                 End If
             End If

@@ -58,18 +58,18 @@ Partial Public Class FrmCyteVoforInstclient
             ElseIf e.Control Then
                 ' 82 is the key code of R. Shortcuts go through PerformClick so that the same
                 ' handler runs as for a mouse click.
-                If e.KeyValue = 82 Or e.KeyValue = 114 Then ''R
+                If e.KeyValue = 82 Then ''R
                     cmdRefresh.PerformClick()
                     ' Returning here skips the SetWorkingSet call below, which runs only for keys
                     ' that are not shortcuts.
                     Exit Sub
-                ElseIf e.KeyValue = 83 Or e.KeyValue = 115 Then ''S
+                ElseIf e.KeyValue = 83 Then ''S
                     cmdSave.PerformClick()
                     Exit Sub
-                ElseIf e.KeyValue = 69 Or e.KeyValue = 101 Then ''E
+                ElseIf e.KeyValue = 69 Then ''E
                     cmdExcel.PerformClick()
                     Exit Sub
-                ElseIf e.KeyValue = 88 Or e.KeyValue = 120 Then ''X
+                ElseIf e.KeyValue = 88 Then ''X
                     cmdExit.PerformClick()
                     Exit Sub
                 End If

@@ -36,20 +36,19 @@ Partial Public Class FrmCyteVoforInstclient
                     Case DialogResult.No
                 End Select
             ElseIf e.Control Then
-                ' A letter key's KeyValue is its uppercase key code, e.g. Keys.R = 82; the +32
-                ' form (114) also matches the lowercase character code.
-                If (e.KeyValue = Keys.R) Or (e.KeyValue = Keys.R + 32) Then
+                ' A letter key's KeyValue is its uppercase key code, e.g. Keys.R = 82.
+                If e.KeyValue = Keys.R Then
                     Me.cmdRefresh.PerformClick()
                     ' Returning here skips the disposeActiveInstance call at the end, so it does
                     ' not run for a handled shortcut.
                     Exit Sub
-                ElseIf (e.KeyValue = Keys.S) Or (e.KeyValue = Keys.S + 32) Then
+                ElseIf e.KeyValue = Keys.S Then
                     Me.cmdSave.PerformClick()
                     Exit Sub
-                ElseIf (e.KeyValue = Keys.E) Or (e.KeyValue = Keys.E + 32) Then
+                ElseIf e.KeyValue = Keys.E Then
                     Me.cmdExcel.PerformClick()
                     Exit Sub
-                ElseIf (e.KeyValue = Keys.X) Or (e.KeyValue = Keys.X + 32) Then
+                ElseIf e.KeyValue = Keys.X Then
                     Me.cmdExit.PerformClick()
                     Exit Sub
                 End If

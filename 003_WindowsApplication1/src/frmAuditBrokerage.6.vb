@@ -270,21 +270,21 @@ Partial Public Class frmAuditBrokerage
                     cmdExit_Click()
                 End If
             ElseIf e.Control = True Then
-                If e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32 Then
+                If e.KeyValue = Keys.E Then
                     ' Focus moves to the button before its handler runs, as it would with a real
                     ' click.
                     cmdExit.Focus()
                     cmdExit_Click(sender, e)
-                ElseIf e.KeyValue = Keys.G Or e.KeyValue = Keys.G + 32 Then
+                ElseIf e.KeyValue = Keys.G Then
                     cmdGrid.Focus()
                     cmdGrid_Click(sender, e)
-                ElseIf e.KeyValue = Keys.R Or e.KeyValue = Keys.R + 32 Then
+                ElseIf e.KeyValue = Keys.R Then
                     cmdRefresh.Focus()
                     cmdRefresh_Click(sender, e)
-                ElseIf e.KeyValue = Keys.L Or e.KeyValue = Keys.L + 32 Then
+                ElseIf e.KeyValue = Keys.L Then
                     cmdColour.Focus()
                     cmdColour_Click(sender, e)
-                ElseIf e.KeyValue = Keys.C Or e.KeyValue = Keys.C + 32 Then
+                ElseIf e.KeyValue = Keys.C Then
                     cmdExcel.Focus()
                     cmdExcel_Click(sender, e)
 

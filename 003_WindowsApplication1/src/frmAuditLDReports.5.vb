@@ -396,23 +396,23 @@ Public Class frmAuditLDReports
                 If e.KeyValue = 27 Then
                     Me.Close()
                     Exit Sub
-                ElseIf e.KeyValue = 69 Or e.KeyValue = 101 Then
+                ElseIf e.KeyValue = 69 Then
                     cmdExit.Focus()
                     Call cmdExit_Click(sender, e)
                     Exit Sub
-                ElseIf e.KeyValue = 71 Or e.KeyValue = 103 Then
+                ElseIf e.KeyValue = 71 Then
                     cmdGrid.Focus()
                     Call cmdGrid_Click(sender, e)
                     Exit Sub
-                ElseIf e.KeyValue = 82 Or e.KeyValue = 114 Then
+                ElseIf e.KeyValue = 82 Then
                     cmdRefresh.Focus()
                     Call cmdRefresh_Click(sender, e)
                     Exit Sub
-                ElseIf e.KeyValue = 76 Or e.KeyValue = 108 Then
+                ElseIf e.KeyValue = 76 Then
                     cmdColour.Focus()
                     Call cmdColour_Click(sender, e)
                     Exit Sub
-                ElseIf e.KeyValue = 67 Or e.KeyValue = 99 Then
+                ElseIf e.KeyValue = 67 Then
                     cmdExcel.Focus()
                     Call cmdExcel_Click(sender, e)
                     Exit Sub

@@ -133,19 +133,19 @@ Partial Public Class frmBoHolderVerifyTransmit
             ' Ctrl+R, Ctrl+S, Ctrl+E and Ctrl+X go through PerformClick, so each key runs the same
             ' Click handler as its button.
             If e.Control Then
-                If e.KeyValue = 82 Or e.KeyValue = 114 Then
+                If e.KeyValue = 82 Then
                     cmdRefresh.PerformClick()
                     Return
                 End If
-                If e.KeyValue = 83 Or e.KeyValue = 115 Then
+                If e.KeyValue = 83 Then
                     cmdSave.PerformClick()
                     Return
                 End If
-                If e.KeyValue = 69 Or e.KeyValue = 101 Then
+                If e.KeyValue = 69 Then
                     cmdExcel.PerformClick()
                     Return
                 End If
-                If e.KeyValue = 88 Or e.KeyValue = 120 Then
+                If e.KeyValue = 88 Then
                     cmdExit.PerformClick()
                     Return
                 End If

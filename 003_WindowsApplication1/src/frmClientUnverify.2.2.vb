@@ -24,15 +24,15 @@ Partial Public Class frmClientUnverify
             If e.KeyCode = Keys.Escape Then
                 Clearform()
             ElseIf e.Control Then
-                ' Each shortcut is matched on both numeric key values listed, so Ctrl+R refreshes,
+                ' Each shortcut is matched on its letter key, so Ctrl+R refreshes,
                 ' Ctrl+S saves, Ctrl+E exports and Ctrl+X exits.
-                If e.KeyValue = 82 Or e.KeyValue = 114 Then
+                If e.KeyCode = Keys.R Then
                     cmdRefresh.PerformClick()
-                ElseIf e.KeyValue = 83 Or e.KeyValue = 115 Then
+                ElseIf e.KeyCode = Keys.S Then
                     cmdSave.PerformClick()
-                ElseIf e.KeyValue = 69 Or e.KeyValue = 101 Then
+                ElseIf e.KeyCode = Keys.E Then
                     cmdExcel.PerformClick()
-                ElseIf e.KeyValue = 88 Or e.KeyValue = 120 Then
+                ElseIf e.KeyCode = Keys.X Then
                     cmdExit.PerformClick()
                 End If
             ElseIf e.KeyCode = Keys.F1 Then

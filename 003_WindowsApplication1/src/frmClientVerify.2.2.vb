@@ -26,13 +26,13 @@ Partial Public Class frmClientVerify
             ElseIf e.Control Then
                 ' 82 is the key code of R, so Ctrl+R clicks Refresh. The S, E and X branches below
                 ' follow the same pattern.
-                If e.KeyValue = 82 Or e.KeyValue = 114 Then
+                If e.KeyValue = 82 Then
                     cmdRefresh.PerformClick()
-                ElseIf e.KeyValue = 83 Or e.KeyValue = 115 Then
+                ElseIf e.KeyValue = 83 Then
                     cmdSave.PerformClick()
-                ElseIf e.KeyValue = 69 Or e.KeyValue = 101 Then
+                ElseIf e.KeyValue = 69 Then
                     cmdExcel.PerformClick()
-                ElseIf e.KeyValue = 88 Or e.KeyValue = 120 Then
+                ElseIf e.KeyValue = 88 Then
                     cmdExit.PerformClick()
                 End If
             ElseIf e.KeyCode = Keys.F1 Then

@@ -48,16 +48,16 @@ Partial Public Class frmClientVerify
                 ' clicks share one code path.
                 If e.Control = True Then
 
-                    If e.KeyValue = 82 Or e.KeyValue = 114 Then
+                    If e.KeyValue = 82 Then
                         cmdRefresh.PerformClick()
 
-                    ElseIf e.KeyValue = 83 Or e.KeyValue = 115 Then
+                    ElseIf e.KeyValue = 83 Then
                         cmdSave.PerformClick()
 
-                    ElseIf e.KeyValue = 69 Or e.KeyValue = 101 Then
+                    ElseIf e.KeyValue = 69 Then
                         cmdExcel.PerformClick()
 
-                    ElseIf e.KeyValue = 88 Or e.KeyValue = 120 Then
+                    ElseIf e.KeyValue = 88 Then
                         cmdExit.PerformClick()
                     End If
                 Else

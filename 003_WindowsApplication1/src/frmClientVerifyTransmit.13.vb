@@ -101,13 +101,13 @@ Partial Public Class frmClientVerifyTransmit
                     Case 2
                         ' 82, 83, 69 and 88 are Keys.R, S, E and X. So Ctrl+R refreshes, Ctrl+S
                         ' saves, Ctrl+E exports and Ctrl+X closes, each by clicking its button.
-                        If e.KeyValue = 82 Or e.KeyValue = 114 Then
+                        If e.KeyValue = 82 Then
                             cmdRefresh.PerformClick()
-                        ElseIf e.KeyValue = 83 Or e.KeyValue = 115 Then
+                        ElseIf e.KeyValue = 83 Then
                             cmdSave.PerformClick()
-                        ElseIf e.KeyValue = 69 Or e.KeyValue = 101 Then
+                        ElseIf e.KeyValue = 69 Then
                             cmdExcel.PerformClick()
-                        ElseIf e.KeyValue = 88 Or e.KeyValue = 120 Then
+                        ElseIf e.KeyValue = 88 Then
                             cmdExit.PerformClick()
                         End If
                 End Select

@@ -123,7 +123,7 @@ Partial Public Class frmComRptLet
                 If e.KeyValue = Keys.Escape Then
                     Me.Close()
 
-                ElseIf e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32 Then
+                ElseIf e.KeyValue = Keys.E Then
                     UsrRptComFilter1.pcResultData = ""
                     btnExcel_Click(sender, e)
 
@@ -135,15 +135,15 @@ Partial Public Class frmComRptLet
                     If UsrRptComFilter1.pcResultData <> "" Then
                         btnOk_Click(sender, e)
                     End If
-                ElseIf e.KeyValue = Keys.R Or e.KeyValue = Keys.R + 32 Then
+                ElseIf e.KeyValue = Keys.R Then
 
                     btncriteria.Focus()
                     btncriteria_Click(sender, e)
-                ElseIf e.KeyValue = Keys.M Or e.KeyValue = Keys.M + 32 Then
+                ElseIf e.KeyValue = Keys.M Then
 
                     btnEmail.Focus()
                     btnEmail_Click(sender, e)
-                ElseIf e.KeyValue = Keys.S Or e.KeyValue = Keys.S + 32 Then
+                ElseIf e.KeyValue = Keys.S Then
 
                     Dim lbSettingFocused As Boolean = cmdSetting.Focus()
                     cmdSetting_Click(sender, e)

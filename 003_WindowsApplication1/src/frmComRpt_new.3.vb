@@ -127,7 +127,7 @@ Partial Public Class frmComRpt_new
                     Me.Close()
                     Exit Sub
                 End If
-                If e.KeyValue = Keys.E Or e.KeyValue = 101 Then
+                If e.KeyValue = Keys.E Then
                     ' Setting EXCEL here means pcResultData is no longer SCREEN, so a later Ctrl+O
                     ' will preview.
                     UsrRptComFilter1.pcResultData = "EXCEL"
@@ -144,7 +144,7 @@ Partial Public Class frmComRpt_new
                     End If
                     Exit Sub
                 End If
-                If e.KeyValue = Keys.R Or e.KeyValue = 114 Then
+                If e.KeyValue = Keys.R Then
                     cwPrint()
                     Exit Sub
                 End If

@@ -80,12 +80,10 @@ Public Class frmErrorLog
     Private Sub frmErrorLog_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             If e.Control = True Then
-                ' Accepts the key code and that code plus 32, e.g. 83 or 115 for S, and 88 or 120
-                ' for X.
-                If e.KeyValue = Keys.S Or e.KeyValue = Keys.S + 32 Then
+                If e.KeyValue = Keys.S Then
                     cmdemail.PerformClick()
                     Exit Sub
-                ElseIf e.KeyValue = Keys.X Or e.KeyValue = Keys.X + 32 Then
+                ElseIf e.KeyValue = Keys.X Then
                     cmdExit.PerformClick()
                     Exit Sub
                 End If

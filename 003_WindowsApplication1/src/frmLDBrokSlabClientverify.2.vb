@@ -42,17 +42,15 @@ Partial Public Class frmLDBrokSlabClientverify
                 End Select
             ElseIf e.Control Then
                 Select Case True
-                    ' Each shortcut tests two KeyValue codes, the upper- and lower-case character,
-                    ' so that either value triggers it.
-                    Case e.KeyValue = 82 Or e.KeyValue = 114 'ctrl+r
+                    Case e.KeyValue = 82 'ctrl+r
                         cmdRefresh.PerformClick()
-                    Case e.KeyValue = 83 Or e.KeyValue = 115 'ctrl+s
+                    Case e.KeyValue = 83 'ctrl+s
                         cmdSave.PerformClick()
-                    Case e.KeyValue = 69 Or e.KeyValue = 101 'ctrl+e
+                    Case e.KeyValue = 69 'ctrl+e
                         cmdExcel.PerformClick()
                     ' Ctrl+X goes through cmdExit, so it still asks for confirmation before
                     ' closing.
-                    Case e.KeyValue = 88 Or e.KeyValue = 120 'ctrl+x
+                    Case e.KeyValue = 88 'ctrl+x
                         cmdExit.PerformClick()
                     Case Else
 

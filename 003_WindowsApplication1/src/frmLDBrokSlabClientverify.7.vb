@@ -74,16 +74,16 @@ Public Class frmLDBrokSlabClientverify
                 Exit Sub
             End If
             If e.Control Then
-                If e.KeyValue = 82 Or e.KeyValue = 114 Then
+                If e.KeyValue = 82 Then
                     cmdRefresh.PerformClick()
                     Exit Sub
-                ElseIf e.KeyValue = 83 Or e.KeyValue = 115 Then
+                ElseIf e.KeyValue = 83 Then
                     cmdSave.PerformClick()
                     Exit Sub
-                ElseIf e.KeyValue = 69 Or e.KeyValue = 101 Then
+                ElseIf e.KeyValue = 69 Then
                     cmdExcel.PerformClick()
                     Exit Sub
-                ElseIf e.KeyValue = 88 Or e.KeyValue = 120 Then
+                ElseIf e.KeyValue = 88 Then
                     cmdExit.PerformClick()
                     Exit Sub
                 End If

@@ -90,13 +90,11 @@ Public Class frmLDJVTransfer
             If e.KeyCode = Keys.Escape Then
                 Call Clearform()
             ElseIf e.Control Then
-                ' Keys.R + Keys.Space is 82 + 32 = 114, the value of Keys.F3, so Ctrl+F3 also
-                ' refreshes. In the same way Ctrl+F4 (83 + 32) saves and Ctrl+F9 (88 + 32) exits.
-                If e.KeyValue = Keys.R Or e.KeyValue = Keys.R + Keys.Space Then
+                If e.KeyValue = Keys.R Then
                     Me.cmdRefresh.PerformClick()
-                ElseIf e.KeyValue = Keys.S Or e.KeyValue = Keys.S + Keys.Space Then
+                ElseIf e.KeyValue = Keys.S Then
                     Me.cmdSave.PerformClick()
-                ElseIf e.KeyValue = Keys.X Or e.KeyValue = Keys.X + Keys.Space Then
+                ElseIf e.KeyValue = Keys.X Then
                     Me.cmdExit.PerformClick()
                 End If
             ElseIf e.KeyCode = Keys.F1 Then

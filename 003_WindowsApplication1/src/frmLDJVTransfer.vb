@@ -109,11 +109,11 @@ Public Class frmLDJVTransfer
                 ' Escape is the only way to reach reset, and reset asks for confirmation itself.
                 Call cmdReset_Click()
             ElseIf e.Control = True Then
-                If (e.KeyValue = Keys.R) Or (e.KeyValue = Asc("r")) Then
+                If e.KeyValue = Keys.R Then
                     cmdRefresh.PerformClick()
-                ElseIf (e.KeyValue = Keys.S) Or (e.KeyValue = Asc("s")) Then
+                ElseIf e.KeyValue = Keys.S Then
                     cmdSave.PerformClick()
-                ElseIf (e.KeyValue = Keys.X) Or (e.KeyValue = Asc("x")) Then
+                ElseIf e.KeyValue = Keys.X Then
                     cmdExit.PerformClick()
                 End If
             ElseIf e.KeyCode = Keys.F1 Then

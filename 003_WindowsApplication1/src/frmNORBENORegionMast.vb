@@ -66,13 +66,13 @@ Public Class frmNORBENORegionMast
             ElseIf e.Control Then
                 ' The test is on e.Control, so these are Ctrl shortcuts: A adds, Q closes, S
                 ' saves, E edits.
-                If e.KeyValue = 97 Or e.KeyValue = 65 Then   'alt a Add
+                If e.KeyValue = 65 Then   'alt a Add
                     Call mbtAdd()
-                ElseIf e.KeyValue = 113 Or e.KeyValue = 81 Then  ' alt q Quit To Pervious Form
+                ElseIf e.KeyValue = 81 Then  ' alt q Quit To Pervious Form
                     Me.Close()
-                ElseIf e.KeyValue = 83 Or e.KeyValue = 115 Then  ' Alt s Save
+                ElseIf e.KeyValue = 83 Then  ' Alt s Save
                     Call mbtSave()
-                ElseIf e.KeyValue = 101 Or e.KeyValue = 69 Then  'Alt E edit
+                ElseIf e.KeyValue = 69 Then  'Alt E edit
                     Call mbtModify()
                 End If
             ElseIf e.KeyCode = Keys.F1 Then     'Help... on F1

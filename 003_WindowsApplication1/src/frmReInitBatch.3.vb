@@ -48,18 +48,16 @@ Partial Public Class frmReInitBatch
         Try
             If e.Control = True Then
                 Select Case True
-                    ' KeyValue carries the key code; the +32 also accepts the lowercase character
-                    ' code, e.g. Keys.R is 82 and 82 + 32 is 114.
-                    Case e.KeyValue = Keys.R Or e.KeyValue = Keys.R + 32
+                    Case e.KeyValue = Keys.R
                         cmdRefresh.PerformClick()
                         Exit Sub
-                    Case e.KeyValue = Keys.S Or e.KeyValue = Keys.S + 32
+                    Case e.KeyValue = Keys.S
                         cmdSave.PerformClick()
                         Exit Sub
-                    Case e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32
+                    Case e.KeyValue = Keys.E
                         cmdExcel.PerformClick()
                         Exit Sub
-                    Case e.KeyValue = Keys.X Or e.KeyValue = Keys.X + 32
+                    Case e.KeyValue = Keys.X
                         cmdExit.PerformClick()
                         Exit Sub
                 End Select

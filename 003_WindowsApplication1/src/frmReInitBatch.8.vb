@@ -88,22 +88,22 @@ Public Class frmReInitBatch
             ' press fires at most one button.
             If e.Control = True Then
                 'R
-                If e.KeyValue = 82 Or e.KeyValue = 114 Then
+                If e.KeyValue = 82 Then
                     cmdRefresh.PerformClick()
                     Exit Sub
                 End If
                 'S
-                If e.KeyValue = 83 Or e.KeyValue = 115 Then
+                If e.KeyValue = 83 Then
                     cmdSave.PerformClick()
                     Exit Sub
                 End If
                 'E
-                If e.KeyValue = 69 Or e.KeyValue = 101 Then
+                If e.KeyValue = 69 Then
                     cmdExcel.PerformClick()
                     Exit Sub
                 End If
                 'X
-                If e.KeyValue = 88 Or e.KeyValue = 120 Then
+                If e.KeyValue = 88 Then
                     cmdExit.PerformClick()
                     Exit Sub
                 End If

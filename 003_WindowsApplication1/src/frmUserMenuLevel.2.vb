@@ -57,12 +57,12 @@ Partial Public Class frmUserMenuLevel
                 If mCuact <> "I" Then Return
                 If XtraMessageBox.Show("Clear Form Details", "ZENSATRO - " + Me.Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then Clearform()
             ElseIf e.Control Then
-                ' 83/115 and 69/101 are the character codes of S/s and E/e, matching the Ctrl+S
+                ' 83 and 69 are the key codes of S and E, matching the Ctrl+S
                 ' and Ctrl+E tooltips.
-                If e.KeyValue = 83 Or e.KeyValue = 115 Then
+                If e.KeyValue = 83 Then
                     cmdSave.PerformClick()
                     Return
-                ElseIf e.KeyValue = 69 Or e.KeyValue = 101 Then
+                ElseIf e.KeyValue = 69 Then
                     cmdEdit.PerformClick()
                     Return
                 ElseIf e.KeyCode = Keys.X Then

@@ -69,11 +69,10 @@ Public Class frmUserMenuLevel
                     txtExit()
                 End If
             ElseIf e.Control Then
-                ' Keys.S + 32 is 115, the character code of a lower-case s. The same applies to E.
-                If e.KeyValue = Keys.S Or e.KeyValue = Keys.S + 32 Then
+                If e.KeyValue = Keys.S Then
                     cmdSave.PerformClick()
                     Exit Sub
-                ElseIf e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32 Then
+                ElseIf e.KeyValue = Keys.E Then
                     cmdEdit.PerformClick()
                     Exit Sub
                 ElseIf e.KeyCode = Keys.X Then

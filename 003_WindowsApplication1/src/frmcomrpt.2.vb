@@ -183,7 +183,7 @@ Partial Public Class frmcomrpt
                 If e.Control = True Then
                     If e.KeyValue = 27 Then
                         Call Me.Close()
-                    ElseIf e.KeyValue = 69 Or e.KeyValue = 101 Then
+                    ElseIf e.KeyValue = 69 Then
                         ' The result value is set before btnExit_Click so the filter control holds
                         ' it when the exit handler runs.
                         UsrRptComFilter1.pcResultData = gp_Rlbl(1872400)
@@ -198,8 +198,8 @@ Partial Public Class frmcomrpt
                             Exit Sub
                         End If
                         btnOk_Click(sender, e)
-                    ElseIf e.KeyValue = 82 Or e.KeyValue = 114 Then
-                        ' Ctrl+R, key value 82 or 114, focuses the criteria button and then runs
+                    ElseIf e.KeyValue = 82 Then
+                        ' Ctrl+R, key value 82, focuses the criteria button and then runs
                         ' its handler.
                         btncriteria.Focus()
                         btncriteria_Click(sender, e)
