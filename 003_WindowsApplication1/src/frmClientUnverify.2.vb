@@ -24,24 +24,24 @@ Partial Public Class frmClientUnverify
                 Exit Sub
             Else
                 If e.Control Then
-                    ' KeyValue is compared with both the Keys code and that code plus 32, the
-                    ' lowercase character code. For R, that is 82 or 114.
-                    If e.KeyValue = Keys.R Or e.KeyValue = Keys.R + 32 Then
+                    ' KeyValue is compared with the Keys code, which is the same for upper and
+                    ' lower case. For R, that is 82.
+                    If e.KeyValue = Keys.R Then
                         Select Case 1
                             Case 1
                                 cmdRefresh.PerformClick()
                         End Select
-                    ElseIf e.KeyValue = Keys.S Or e.KeyValue = Keys.S + 32 Then
+                    ElseIf e.KeyValue = Keys.S Then
                         Select Case 1
                             Case 1
                                 cmdSave.PerformClick()
                         End Select
-                    ElseIf e.KeyValue = Keys.E Or e.KeyValue = Keys.E + 32 Then
+                    ElseIf e.KeyValue = Keys.E Then
                         Select Case 1
                             Case 1
                                 cmdExcel.PerformClick()
                         End Select
-                    ElseIf e.KeyValue = Keys.X Or e.KeyValue = Keys.X + 32 Then
+                    ElseIf e.KeyValue = Keys.X Then
                         Select Case 1
                             Case 1
                                 cmdExit.PerformClick()
