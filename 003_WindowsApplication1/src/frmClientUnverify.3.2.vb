@@ -152,8 +152,8 @@ Partial Public Class frmClientUnverify
             grConUnVerifyClient.DataSource = Nothing
         End If
         ' Both labels start at the number of rows loaded.
-        lblRecordstoUnVerify.Text = "Total Records to UnVerify   " & moClientVerify.Rows.Count.ToString
-        lblRecordsUnVerified.Text = "Records UnVerified   " & moClientVerify.Rows.Count.ToString
+        lblRecordstoUnVerify.Text = "Total Records to UnVerify   " & If(moClientVerify Is Nothing, 0, moClientVerify.Rows.Count).ToString
+        lblRecordsUnVerified.Text = "Records UnVerified   " & If(moClientVerify Is Nothing, 0, moClientVerify.Rows.Count).ToString
 
         mncount = 0
         ' Refresh is disabled after a load, while Save and Excel are enabled. This handler does
@@ -264,7 +264,7 @@ Partial Public Class frmClientUnverify
             mstrSQLQuery = " SELECT TBLCLMAST.CCLIENTCODE, TBLCUSTOMERSTATUSLOOKUP.CCUSTOMERSTATUS AS STATUS, " _
                        & " TBLCUSTOMERSUBSTATUSLOOKUP.CCUSTOMERSTATUS AS SUBSTATUS, " _
                        & " TBLCUSTOMERCATEGORYLOOKUP.CCUSTOMERCATEGORY AS CUSTOMERCATEGORY, " _
-                       & " TBLCDSLCLDETAILS.DACCOUNTOPENINGDATE, TBLCDSLCLDETAILS.CBRANCHCODE, TBLCDSLCLDETAILS.CFAMILYCODE, TBLCLMAST.CCLIENTCODE" _
+                       & " TBLCDSLCLDETAILS.DACCOUNTOPENINGDATE, TBLCDSLCLDETAILS.CBRANCHCODE, TBLCDSLCLDETAILS.CFAMILYCODE, TBLCLMAST.NCOMMONCLIENTNUMBER" _
                         & " FROM TBLCLMAST TBLCLMAST, TBLCDSLCLDETAILS TBLCDSLCLDETAILS, DPCDSL.TBLCUSTOMERSTATUSLOOKUP@CMCDSLLINK, " _
                         & "DPCDSL.TBLCUSTOMERSUBSTATUSLOOKUP@CMCDSLLINK, DPCDSL.TBLCUSTOMERCATEGORYLOOKUP@CMCDSLLINK " _
                         & " WHERE TBLCLMAST.NCOMMONCLIENTNUMBER = TBLCDSLCLDETAILS.NCOMMONCLIENTNUMBER" _
@@ -330,6 +330,7 @@ Partial Public Class frmClientUnverify
                        & IIf(Form_Purpose.Equals(FormPurpose.VerifyToUnverify), " AND TBLCLMAST.CCLIENTSTATUS = 'V' ", " AND TBLCLMAST.CCLIENTSTATUS = 'V' AND TBLCLMAST.cformstatus = 'U' ") _
                        & " AND TBLCLMAST.NACCOUNTTYPE = " & leAcctType.ItemIndex + 1 _
                        & " AND TBLCLMAST.NCOMMONCLIENTNUMBER = TBLFRANKING.NCOMMONCLIENTNUMBER " _
+                       & " AND TBLFRANKING.DRECEIVEDDATE IS NOT NULL " _
                        & " ORDER BY TBLCLMAST.CCLIENTNAME "
         Else
             mstrSQLQuery = " SELECT TBLCLMAST.CCLIENTCODE AS CCLIENTCODE, TBLCUSTOMERSTATUSLOOKUP.CCUSTOMERSTATUS AS CSTATUS, " _

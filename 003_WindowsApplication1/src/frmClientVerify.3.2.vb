@@ -393,7 +393,7 @@ Partial Public Class frmClientVerify
             lcQuery = lcQuery & " Select tblclmast.cClientcode as cClientcode,trim(tblclmast.cclientname) as cclientname, TBLCUSTOMERSTATUSLOOKUP.cCustomerstatus as cStatus, "
             lcQuery = lcQuery & " TBLCUSTOMERSUBSTATUSLOOKUP.cCustomerstatus as cSubstatus, TBLCUSTOMERCATEGORYLOOKUP.cCustomercategory as cCustomerCategory, "
             lcQuery = lcQuery & " tblCDSLClDetails.dAccountopeningdate as dAccountopeningdate, tblCDSLClDetails.cbranchcode as cBranchcode,"
-            lcQuery = lcQuery & " tblCDSLClDetails.cfamilycode as cFamilycode, tblclmast.cclientcode as cClientcode "
+            lcQuery = lcQuery & " tblCDSLClDetails.cfamilycode as cFamilycode, tblclmast.ncommonclientnumber as nCommonclientnumber "
             ' The status, sub-status and category lookups are read through the cmcdsllink database
             ' link. The query fails if that link is unavailable.
             lcQuery = lcQuery & " from tblclmast tblclmast, tblCDSLClDetails tblCDSLClDetails, dpcdsl.TBLCUSTOMERSTATUSLOOKUP@cmcdsllink,"
@@ -414,7 +414,7 @@ Partial Public Class frmClientVerify
             lcQuery = lcQuery & " TBLCUSTOMERSUBSTATUSLOOKUP.ccustomerstatus as Substatus, "
             lcQuery = lcQuery & " TBLCUSTOMERCATEGORYLOOKUP.ccustomercategory as CustomerCategory, "
             lcQuery = lcQuery & " tblCDSLClDetails.daccountopeningdate, tblCDSLClDetails.cbranchcode, tblCDSLClDetails.cfamilycode,"
-            lcQuery = lcQuery & " tblclmast.cclientcode from tblclmast tblclmast, tblCDSLClDetails tblCDSLClDetails,"
+            lcQuery = lcQuery & " tblclmast.ncommonclientnumber from tblclmast tblclmast, tblCDSLClDetails tblCDSLClDetails,"
             lcQuery = lcQuery & " dpcdsl.TBLCUSTOMERSTATUSLOOKUP@cmcdsllink, dpcdsl.TBLCUSTOMERSUBSTATUSLOOKUP@cmcdsllink,"
             lcQuery = lcQuery & " dpcdsl.TBLCUSTOMERCATEGORYLOOKUP@cmcdsllink "
             lcQuery = lcQuery & " Where tblclmast.nCommonclientnumber = tblcdslcldetails.ncommonclientnumber"
