@@ -235,7 +235,7 @@ Partial Public Class frmClientUnverify
         ' on screen. The NSDL and POA bindings are cleared inside their own cases.
         picCDSLBoSignature.DataBindings.Clear()
         picNSDLBoSignature.Image = Nothing
-        pctPOASignature.Image = Nothing
+        If lcOption <> "BoNsdlSignature" Then pctPOASignature.Image = Nothing
         Select Case lcOption
             Case "BoCdslSignature"
                 ' The CDSL signature loads only when gcCdslconnection is "Y"; otherwise the

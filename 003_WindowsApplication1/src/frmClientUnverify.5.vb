@@ -21,7 +21,7 @@ Partial Class frmClientUnverify
         ' client's signature from staying on screen.
         picCDSLBoSignature.DataBindings.Clear()
         picNSDLBoSignature.Image = Nothing
-        pctPOASignature.Image = Nothing
+        If Excg <> "NS" Then pctPOASignature.Image = Nothing
 
         Select Case Excg
             Case "CD"
