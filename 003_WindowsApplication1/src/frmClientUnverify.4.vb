@@ -64,7 +64,7 @@ Partial Public Class frmClientUnverify
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.UnVerify, frmMenu.mnuClientUnverify)
             ' False overwrites any earlier file of the same name, written in the system ANSI
             ' encoding.
-            Dim objGCH As New StreamWriter(PCDriveLetter & "\BKOffice\Downloads\" & flName, False, System.Text.Encoding.Default)
+            Using objGCH As New StreamWriter(PCDriveLetter & "\BKOffice\Downloads\" & flName, False, System.Text.Encoding.Default)
             Dim RowViews As DataView = grVwUnVerifyClient.DataSource
             ' Column 0 of the bound view is the tick column, so only ticked rows are written.
             Dim filteredRowViews = From item In RowViews.Cast(Of Object)() Where item(0) = True
@@ -79,6 +79,7 @@ Partial Public Class frmClientUnverify
             ' one-line file.
             objGCH.WriteLine("|END|")
             objGCH.Close()
+            End Using
             ' No request is sent unless the file is present.
             If Not FileExist(PCDriveLetter, "\BKOffice\Downloads\" & flName) Then
                 Exit Sub
