@@ -328,11 +328,15 @@ Partial Public Class frmClientUnverify
         Dim lcclientcode As String = grVwUnVerifyClient.GetRowCellValue(grVwUnVerifyClient.FocusedRowHandle, "CCLIENTCODE")
         Dim Ncommonclientnumber As Integer = grVwUnVerifyClient.GetRowCellValue(grVwUnVerifyClient.FocusedRowHandle, "NCOMMONCLIENTNUMBER")
         ' CDSL holder and POA signatures load for types 2, 3, 6 and 7. The NSDL holder signature
-        ' loads only for 6 and 7.
+        ' loads for 4, 5, 6 and 7.
         If leAcctType.EditValue = 2 Or leAcctType.EditValue = 3 Then
 
             Call ShowscannedBosign(lcclientcode, Ncommonclientnumber, "BoCdslSignature", "1")
             Call ShowscannedBosign(lcclientcode, Ncommonclientnumber, "BoCdslpoaSignature", "1")
+
+        ElseIf leAcctType.EditValue = 4 Or leAcctType.EditValue = 5 Then
+
+            Call ShowscannedBosign(lcclientcode, Ncommonclientnumber, "BoNsdlSignature", "1")
 
         ElseIf leAcctType.EditValue = 6 Or leAcctType.EditValue = 7 Then
 

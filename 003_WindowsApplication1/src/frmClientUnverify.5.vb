@@ -133,11 +133,14 @@ Partial Class frmClientUnverify
         lClientID = grVwUnVerifyClient.GetRowCellValue(grVwUnVerifyClient.FocusedRowHandle, "Client_ID")
         lBoId = grVwUnVerifyClient.GetRowCellValue(grVwUnVerifyClient.FocusedRowHandle, "BO_ID")
 
-        ' These values follow the tab flags. Types 2 and 3 include CDSL, and types 6 and 7 include
-        ' CDSL and NSDL. Types 1, 4 and 5 load no signatures.
+        ' These values follow the tab flags. Types 2 and 3 include CDSL, types 4 and 5 include
+        ' NSDL, and types 6 and 7 include CDSL and NSDL. Type 1 loads no signatures.
         If leAcctType.EditValue = 2 Or leAcctType.EditValue = 3 Then
             show_sign(lClientID, lBoId, "CD", , , , "1000000")
             show_sign(lClientID, lBoId, "PZ", , , , "1000000")
+        ElseIf leAcctType.EditValue = 4 Or leAcctType.EditValue = 5 Then
+            show_sign(lClientID, lBoId, "PZ", , , , "1000000")
+            show_sign(lClientID, lBoId, "NS", , , , "1000000")
         ElseIf leAcctType.EditValue = 6 Or leAcctType.EditValue = 7 Then
             show_sign(lClientID, lBoId, "CD", , , , "1000000")
             show_sign(lClientID, lBoId, "PZ", , , , "1000000")
