@@ -307,12 +307,12 @@ Partial Public Class frmClientVerify
                 Exit Sub
             End If
         Else
-            ' A Nothing result clears only the main grid and then falls through to the counter and
-            ' button code below. The counters then show the grid's current row count, and Save is
-            ' enabled.
+            ' A Nothing result (the data call has shown its error) clears only the main grid and
+            ' leaves the method before the counter and button code below.
             grConVerifyClient.DataSource = Nothing
             leAcctType.Enabled = True
             leAcctType.Focus()
+            Exit Sub
         End If
 
         ' RowCount is taken while the new auto-filter row is still empty, so it counts every
@@ -354,8 +354,8 @@ Partial Public Class frmClientVerify
             lcQuery = lcQuery & " and tblclmast.naccounttype = " & leAcctType.ItemIndex + 1
             lcQuery = lcQuery & " Order by tblclmast.cClientcode "
         Else
-            ' Without franking, the back-office query has no account-type filter. It lists every
-            ' active client that has details, bank and cheque rows.
+            ' Without franking, the back-office query lists every active client of the chosen
+            ' account type that has details, bank and cheque rows.
             lcQuery = ""
             lcQuery = lcQuery & " Select tblClmast.cClientcode as cClientcode,trim(tblclmast.cclientname) as cclientname, tblLDClDetails.cTerminalid as cTerminalid, "
             lcQuery = lcQuery & " tblLDClDpBank.cBranchcode as cBranchcode, tblLDClDpBank.cFamilycode as cFamilycode,"
@@ -367,6 +367,7 @@ Partial Public Class frmClientVerify
             lcQuery = lcQuery & " and tblclmast.ncommonclientnumber = tblldclchqprdet.ncommonclientnumber "
             lcQuery = lcQuery & " and tblclmast.ncommonclientnumber = tblldcldpbank.ncommonclientnumber "
             lcQuery = lcQuery & " and tblldcldpbank.cfirmnumber = tblldclchqprdet.cfirmnumber "
+            lcQuery = lcQuery & " and tblclmast.naccounttype = " & leAcctType.ItemIndex + 1
             lcQuery = lcQuery & " Order by tblclmast.cClientcode  "
         End If
 
@@ -452,9 +453,8 @@ Partial Public Class frmClientVerify
             lcQuery = lcQuery & " and tblNSDLClDetails.ncustomerstatuscode = TBLCUSTOMERSUBSTATUSLOOKUP.ncustomerstatuscode "
             lcQuery = lcQuery & " and tblNSDLClDetails.ncustomercategorycode = TBLCUSTOMERCATEGORYLOOKUP.ncustomercategorycode "
             lcQuery = lcQuery & " and tblclmast.cclientstatus = 'A' and tblclmast.naccounttype = " & leAcctType.ItemIndex + 1
-            ' Unlike the CDSL franking query, this one needs only a franking row, whether or not
-            ' DRECEIVEDDATE is set.
-            lcQuery = lcQuery & " and tblclmast.ncommonclientnumber = tblfranking.ncommonclientnumber "
+            ' Like the CDSL franking query, this one needs a franking row with DRECEIVEDDATE set.
+            lcQuery = lcQuery & " and tblclmast.ncommonclientnumber = tblfranking.ncommonclientnumber and tblfranking.dReceivedDate Is Not null "
             lcQuery = lcQuery & " Order by tblclmast.cclientcode "
         Else
             lcQuery = ""
