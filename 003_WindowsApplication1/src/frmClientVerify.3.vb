@@ -15,6 +15,7 @@ Partial Public Class frmClientVerify
         ' Setting e.Cancel keeps the form open for anyone who is not an Isparc reviewer.
         If IsIsparcReviewer = False Then
             e.Cancel = True
+            Exit Sub
         End If
         ' Each table is checked for Nothing first, because calling Clear on Nothing would throw a
         ' NullReferenceException.
