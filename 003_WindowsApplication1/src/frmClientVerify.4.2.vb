@@ -265,13 +265,15 @@ Partial Public Class frmClientVerify
             With grVwVerifyClient
                 If lnrowhdlnumber >= 0 Then
 
-                    If RepReject.ValueChecked = CheckState.Unchecked Then
+                    If CType(sender, CheckEdit).Checked = False Then
 
+                        If .GetRowCellValue(lnrowhdlnumber, "NVERIFY") <> 1 Then mncount = mncount + 1
                         .SetRowCellValue(lnrowhdlnumber, "NVERIFY", 1)
                         .SetRowCellValue(lnrowhdlnumber, "CSTATUS", "V")
                         .SetRowCellValue(lnrowhdlnumber, "NREJECT", 0)
 
                     Else
+                        If .GetRowCellValue(lnrowhdlnumber, "NVERIFY") = 1 Then mncount = mncount - 1
                         .SetRowCellValue(lnrowhdlnumber, "NVERIFY", 0)
                         .SetRowCellValue(lnrowhdlnumber, "CSTATUS", "")
                         .SetRowCellValue(lnrowhdlnumber, "NREJECT", 1)

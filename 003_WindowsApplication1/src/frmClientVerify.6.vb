@@ -285,11 +285,13 @@ Partial Public Class frmClientVerify
             If Not rc < 0 Then
                 ' Clearing Reject marks the row verified, and setting it marks the row for return.
                 ' The two flags are never both 1.
-                If RepReject.ValueChecked = CheckState.Unchecked Then
+                If CType(sender, CheckEdit).Checked = False Then
+                    If .GetRowCellValue(rc, "fieldverify") <> 1 Then mncount = mncount + 1
                     .SetRowCellValue(rc, "fieldverify", 1)
                     .SetRowCellValue(rc, "instverifyremarks", "Verified")
                     .SetRowCellValue(rc, "returncheck", 0)
                 Else
+                    If .GetRowCellValue(rc, "fieldverify") = 1 Then mncount = mncount - 1
                     .SetRowCellValue(rc, "fieldverify", 0)
                     .SetRowCellValue(rc, "instverifyremarks", "")
                     .SetRowCellValue(rc, "returncheck", 1)
@@ -297,7 +299,6 @@ Partial Public Class frmClientVerify
             End If
         End With
 
-        ' mncount is not changed here, so a single-row toggle does not alter the displayed count.
         lblRecordsVerified.Text = mncount
 
     End Sub

@@ -134,6 +134,24 @@ Public Class VerifyTransmitTests
         End Using
     End Sub
 
+    ''' <summary>A reject ticked and cleared again by the user leaves the client verified and counted, not rejected.</summary>
+    <Fact>
+    Public Sub ClientVerifyRejectClearedAgainVerifiesTheClient()
+        Dim opened = OtherMastersTests.Opened("VerifyInfi", "frmClientVerify")
+        Try
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(opened.Screen, "grVwVerifyClient")
+            Refreshed(opened.Screen, 1)
+            Dim row = grid.LocateByValue("CCLIENTCODE", "VT14002")
+            OtherMastersTests.Tick(grid, row, "NREJECT")
+            OtherMastersTests.Tick(grid, row, "NREJECT")
+            Assert.Equal(0, CInt(grid.GetRowCellValue(row, "NREJECT")))
+            Assert.Equal(1, CInt(grid.GetRowCellValue(row, "NVERIFY")))
+            Assert.Equal("1", Field(Of Control)(opened.Screen, "lblRecordsVerified").Text)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' A client modified after its transmission: Client Verify for Retransmit lists it among the modifications of the
     ''' day (not the entered clients) and verifies it; Client Unverify for Retransmission lists only such verified
