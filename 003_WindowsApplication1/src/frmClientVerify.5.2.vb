@@ -93,7 +93,7 @@ Partial Public Class frmClientVerify
             If vFound = True Then
                 With grVwVerifyClient
                     If val >= 0 Then
-                        If .GetRowCellValue(val, "NVERIFY") = 0 Then
+                        If .GetRowCellValue(val, "NVERIFY") = 1 Then
                             .SetRowCellValue(val, "NVERIFY", 0)
                             .SetRowCellValue(val, "CSTATUS", "")
                             .SetRowCellValue(val, "NREJECT", 0)
@@ -101,11 +101,10 @@ Partial Public Class frmClientVerify
                             mncount = mncount - 1
 
                         Else
-                            .SetRowCellValue(val, "NVERIFY", 1)
-                            .SetRowCellValue(val, "CSTATUS", "V")
+                            .SetRowCellValue(val, "NVERIFY", 0)
+                            .SetRowCellValue(val, "CSTATUS", "")
                             .SetRowCellValue(val, "NREJECT", 0)
                             .SetRowCellValue(val, "CREASON", "")
-                            mncount = mncount + 1
                         End If
 
                         lblRecordsVerified.Text = mncount
@@ -289,6 +288,7 @@ Partial Public Class frmClientVerify
                     grVwVerifyClient.SetRowCellValue(grVwVerifyClient.FocusedRowHandle, "CREASON", vArr(1))
                 End If
             End If
+            RetTypeChange.Dispose()
         End If
 
 
@@ -327,7 +327,7 @@ Partial Public Class frmClientVerify
                     ctxtMaker.Text = vArr(0).Trim
 
                 End If
-
+                RetTypeChange.Dispose()
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)

@@ -179,7 +179,7 @@ Partial Public Class frmClientVerify
 
                     Dim chkboxscroll = vw4.GetRowCellValue(rowHandle, "Verify Checked")
 
-                    If chkboxscroll = 0 Then
+                    If chkboxscroll = 1 Then
                         vw4.SetRowCellValue(rowHandle, "Verify Checked", 0)
                         vw4.SetRowCellValue(rowHandle, "Users", "")
 
@@ -190,12 +190,10 @@ Partial Public Class frmClientVerify
 
                         lblRecordsVerified.Text = mncount
                     Else
-                        vw4.SetRowCellValue(rowHandle, "Verify Checked", 1)
-                        vw4.SetRowCellValue(rowHandle, "Users", frmMenu.pUserId)
+                        vw4.SetRowCellValue(rowHandle, "Verify Checked", 0)
+                        vw4.SetRowCellValue(rowHandle, "Users", "")
                         vw4.SetRowCellValue(rowHandle, "Template Checked", 0)
                         vw4.SetRowCellValue(rowHandle, "Editor Users", "")
-
-                        mncount = mncount + 1
 
                         lblRecordsVerified.Text = mncount
                     End If

@@ -96,6 +96,7 @@ Partial Public Class frmClientVerify
                 End If
 
             End If
+            x.Dispose()
 
         End If
     End Sub
@@ -132,6 +133,7 @@ Partial Public Class frmClientVerify
                     ctxtMaker.Text = arrData(0).Trim
 
                 End If
+                x.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex, Me)

@@ -266,6 +266,7 @@ Partial Public Class frmClientVerifyTransmit
                     grVwVerifyClient.SetRowCellValue(grVwVerifyClient.FocusedRowHandle, "SCRIPCODE", a1(1))
                 End If
             End If
+            frm.Dispose()
         End If
     End Sub
     Private Sub ctxtMaker_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtMaker.KeyDown
@@ -303,6 +304,7 @@ Partial Public Class frmClientVerifyTransmit
                     ' spaces trimmed.
                     ctxtMaker.Text = a1(0).Trim
                 End If
+                frm.Dispose()
             End If
         Catch ex As Exception
             clsMain.DisplayMyError(ex, Me)
