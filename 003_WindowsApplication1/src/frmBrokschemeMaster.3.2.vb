@@ -211,7 +211,6 @@ Partial Public Class frmBrokschemeMaster
         Dim lcbooktype As String
         Dim lncount As Int32
         Dim lnProduct As Int32
-        Dim lbFound As Boolean
         Try
             lcexchangecode = ""
             lcbooktype = ""
@@ -227,15 +226,15 @@ Partial Public Class frmBrokschemeMaster
                     lcexchangecode = logrid.GetRowCellValue(lnsrow, "CEXCHCODE")
                     lcbooktype = logrid.GetRowCellValue(lnsrow, "CBOOKTYPE")
                     lnProduct = logrid.GetRowCellValue(lnsrow, "NPROUCTCODE")
-                    lbFound = False
+                    lncount = 0
                     For lnerow As Integer = 0 To logrid.RowCount - 1
                         If Not lnerow = lnsrow Then
                             ' Option Compare Text makes these string comparisons case-insensitive.
                             If logrid.GetRowCellValue(lnerow, "CEXCHCODE") = lcexchangecode And logrid.GetRowCellValue(lnerow, "CBOOKTYPE") = lcbooktype And logrid.GetRowCellValue(lnerow, "NPROUCTCODE") = lnProduct Then
                                 If Format(logrid.GetRowCellValue(lnerow, "DVALIDUPTO"), "dd/MM/yyyy") = "31/12/2999" Then
-                                    lbFound = True
-                                    ' lncount counts matches across the whole grid, not per row.
-                                    ' The message below depends on the result, not on this count.
+                                    CheckExchcount = True
+                                    ' lncount is reset for each row, so it shows whether this row
+                                    ' has its default row.
                                     lncount += 1
                                     Exit For
                                 Else
@@ -251,11 +250,13 @@ Partial Public Class frmBrokschemeMaster
                             End If
                         End If
                     Next
-                    CheckExchcount = lbFound
-                    If Not lbFound Then Exit For
+                    If lncount = 0 Then
+                        CheckExchcount = False
+                        Exit For
+                    End If
                 End If
             Next
-            If CheckExchcount = False Then
+            If CheckExchcount = False And lncount = 0 Then
                 ' The message names the exchange and book type of the last row examined.
                 XtraMessageBox.Show("Default Date is not set for Exchange " + lcexchangecode + " and Book Type " + lcbooktype + " in " + logrid.Name, "ZENSATRO - LD Brokerage Default Date")
             End If

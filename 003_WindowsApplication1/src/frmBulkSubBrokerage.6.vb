@@ -71,7 +71,6 @@ Partial Public Class frmBulkSubBrokerage
     ''' </summary>
     Private Sub ctxtsubcode4_keydown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles ctxtldsubcode4.KeyDown, ctxtldsubcode3.KeyDown
         Try
-            Dim search As frmCommonSearch
             Dim SearchSQL As String = ""
             Dim aArray() As String
             Dim querystr As String = ""
@@ -121,8 +120,7 @@ Partial Public Class frmBulkSubBrokerage
                     querystr = aarr(0)
 
                 End If
-                search = New frmCommonSearch
-                Using search
+                Using search As New frmCommonSearch
                 With search
                     pubSearchValue = ""
                     .pcSearchFormCap = "Group Code List"

@@ -1080,8 +1080,6 @@ Public Class frmCDSLCharges
             ' A line of commas is written after the data rows.
             sw.WriteLine(",,,,")
             sw.Close()
-        Catch ex As Exception
-            Throw
         Finally
             If sw IsNot Nothing Then
                 sw.Close()

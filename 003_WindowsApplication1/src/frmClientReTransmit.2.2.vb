@@ -95,8 +95,8 @@ Partial Public Class frmClientReTransmit
         cmdRefresh.Enabled = False : cmdSave.Enabled = False
         cmdExcel.Enabled = False
         ' Both dates start at the system date and cannot be edited.
-        ddpfromdt.DateTime = DateTime.ParseExact(Format(gcSystemdate, "dd/MM/yyyy"), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture)
-        ddptodt.DateTime = DateTime.ParseExact(Format(gcSystemdate, "dd/MM/yyyy"), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture)
+        ddpfromdt.DateTime = gcSystemdate
+        ddptodt.DateTime = gcSystemdate
         ddpfromdt.Enabled = False : ddptodt.Enabled = False
         ' For this company code, the client code column is captioned "Form Code".
         If gCompanyinfo(16) = "0028" Then

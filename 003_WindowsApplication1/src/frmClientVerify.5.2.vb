@@ -93,19 +93,11 @@ Partial Public Class frmClientVerify
             If vFound = True Then
                 With grVwVerifyClient
                     If val >= 0 Then
-                        If .GetRowCellValue(val, "NVERIFY") = 1 Then
-                            .SetRowCellValue(val, "NVERIFY", 0)
-                            .SetRowCellValue(val, "CSTATUS", "")
-                            .SetRowCellValue(val, "NREJECT", 0)
-                            .SetRowCellValue(val, "CREASON", "")
-                            mncount = mncount - 1
-
-                        Else
-                            .SetRowCellValue(val, "NVERIFY", 0)
-                            .SetRowCellValue(val, "CSTATUS", "")
-                            .SetRowCellValue(val, "NREJECT", 0)
-                            .SetRowCellValue(val, "CREASON", "")
-                        End If
+                        If .GetRowCellValue(val, "NVERIFY") = 1 Then mncount = mncount - 1
+                        .SetRowCellValue(val, "NVERIFY", 0)
+                        .SetRowCellValue(val, "CSTATUS", "")
+                        .SetRowCellValue(val, "NREJECT", 0)
+                        .SetRowCellValue(val, "CREASON", "")
 
                         lblRecordsVerified.Text = mncount
 

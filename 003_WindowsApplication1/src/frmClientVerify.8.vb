@@ -179,24 +179,14 @@ Partial Public Class frmClientVerify
 
                     Dim chkboxscroll = vw4.GetRowCellValue(rowHandle, "Verify Checked")
 
-                    If chkboxscroll = 1 Then
-                        vw4.SetRowCellValue(rowHandle, "Verify Checked", 0)
-                        vw4.SetRowCellValue(rowHandle, "Users", "")
+                    If chkboxscroll = 1 Then mncount = mncount - 1
+                    vw4.SetRowCellValue(rowHandle, "Verify Checked", 0)
+                    vw4.SetRowCellValue(rowHandle, "Users", "")
 
-                        vw4.SetRowCellValue(rowHandle, "Template Checked", 0)
-                        vw4.SetRowCellValue(rowHandle, "Editor Users", "")
+                    vw4.SetRowCellValue(rowHandle, "Template Checked", 0)
+                    vw4.SetRowCellValue(rowHandle, "Editor Users", "")
 
-                        mncount = mncount - 1
-
-                        lblRecordsVerified.Text = mncount
-                    Else
-                        vw4.SetRowCellValue(rowHandle, "Verify Checked", 0)
-                        vw4.SetRowCellValue(rowHandle, "Users", "")
-                        vw4.SetRowCellValue(rowHandle, "Template Checked", 0)
-                        vw4.SetRowCellValue(rowHandle, "Editor Users", "")
-
-                        lblRecordsVerified.Text = mncount
-                    End If
+                    lblRecordsVerified.Text = mncount
 
                 End If
             Else

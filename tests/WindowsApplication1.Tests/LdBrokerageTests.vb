@@ -545,34 +545,32 @@ Public Class LdBrokerageTests
 
     <Fact>
     Public Sub BrokerageSchemeWithBlankAcopChargesAtTheDefaultMarginRangeIsNotSaved()
-        Using ftp As New AdminUtilitiesTests.FtpReceiver()
-            LogIn("mnuBrokSchemeMaster")
-            Dim menu As New WindowsApplication1.frmMenu()
-            Dim screen As Form = Nothing
+        LogIn("mnuBrokSchemeMaster")
+        Dim menu As New WindowsApplication1.frmMenu()
+        Dim screen As Form = Nothing
+        LoginTests.Answering(Sub()
+                                 menu.Show()
+                                 screen = OpenFromMenu(menu, "mnuBrokSchemeMaster")
+                             End Sub)
+        Dim manager = Field(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
+        Try
+            ' Margin money from 0 to 9999 with the ACOP charges left blank: the save stops with its message.
             LoginTests.Answering(Sub()
-                                     menu.Show()
-                                     screen = OpenFromMenu(menu, "mnuBrokSchemeMaster")
+                                     Click(manager, "Add")
+                                     Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtSchemeCode").Text = "SCH8"
+                                     Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ntxtmarginmoneymax").Text = "9999"
+                                     Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtACOPcharges").Text = ""
                                  End Sub)
-            Dim manager = Field(Of DevExpress.XtraBars.BarManager)(screen, "brMainMenu")
-            Try
-                ' Margin money from 0 to 9999 with the ACOP charges left blank: the save stops with its message.
-                LoginTests.Answering(Sub()
-                                         Click(manager, "Add")
-                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtSchemeCode").Text = "SCH8"
-                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ntxtmarginmoneymax").Text = "9999"
-                                         Field(Of DevExpress.XtraEditors.TextEdit)(screen, "ctxtACOPcharges").Text = ""
-                                     End Sub)
-                Dim shown = AnsweringYes(Sub() Click(manager, "Save"))
-                Assert.Contains(shown, Function(m) m.Contains("ACOP Charges can not be left blank"))
-                Assert.DoesNotContain(shown, Function(m) m.Contains("Do You Want To Save"))
-                Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH8'"))
-            Finally
-                LoginTests.Answering(Sub()
-                                         screen.Dispose()
-                                         menu.Dispose()
-                                     End Sub)
-            End Try
-        End Using
+            Dim shown = AnsweringYes(Sub() Click(manager, "Save"))
+            Assert.Contains(shown, Function(m) m.Contains("ACOP Charges can not be left blank"))
+            Assert.DoesNotContain(shown, Function(m) m.Contains("Do You Want To Save"))
+            Assert.Equal(0L, Scalar("SELECT count(*) FROM zensatro.tblbrokscheme WHERE cschemecode = 'SCH8'"))
+        Finally
+            LoginTests.Answering(Sub()
+                                     screen.Dispose()
+                                     menu.Dispose()
+                                 End Sub)
+        End Try
     End Sub
 
     <Fact>
