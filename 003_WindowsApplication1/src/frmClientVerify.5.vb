@@ -106,8 +106,13 @@ Partial Public Class frmClientVerify
                         End If
                     End If
                     If ddpfromdt.Text <> "" And ddptodt.Text <> "" Then
-                        LdbQuery &= " AND Convert(DateTime,Convert(Varchar(10),ENTERD,101)) >= '" & ddpfromdt.Text.Replace("'", "''") & "' and " & vbCrLf
-                        LdbQuery &= "Convert(DateTime,Convert(Varchar(10),ENTERD,101)) <= '" & ddptodt.Text.Replace("'", "''") & "' " & vbCrLf
+                        If DBName = ConnectionType.Oracle.ToString() Then
+                            LdbQuery &= " AND TRUNC(ENTERD) >= TO_DATE('" & ddpfromdt.Text.Replace("'", "''") & "','DD/MON/YYYY') and " & vbCrLf
+                            LdbQuery &= "TRUNC(ENTERD) <= TO_DATE('" & ddptodt.Text.Replace("'", "''") & "','DD/MON/YYYY') " & vbCrLf
+                        Else
+                            LdbQuery &= " AND Convert(DateTime,Convert(Varchar(10),ENTERD,101)) >= '" & ddpfromdt.Text.Replace("'", "''") & "' and " & vbCrLf
+                            LdbQuery &= "Convert(DateTime,Convert(Varchar(10),ENTERD,101)) <= '" & ddptodt.Text.Replace("'", "''") & "' " & vbCrLf
+                        End If
                     End If
                 End If
             Else
@@ -259,7 +264,7 @@ Partial Public Class frmClientVerify
                 grConVerifyClient.DataSource = Nothing
                 leAcctType.Enabled = True
                 leAcctType.Focus()
-
+                Exit Sub
 
             End If
 
