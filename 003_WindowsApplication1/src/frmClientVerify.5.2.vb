@@ -356,8 +356,8 @@ Partial Public Class frmClientVerify
 
                 Dim vcode As String = ""
                 Dim vName As String = ""
-                vcode = grVwVerifyClient.GetRowCellValue(grVwVerifyClient.FocusedRowHandle, "CCLIENTCODE").ToString.Trim
-                vName = grVwVerifyClient.GetRowCellValue(grVwVerifyClient.FocusedRowHandle, "CCLIENTNAME").ToString.Trim
+                vcode = Convert.ToString(grVwVerifyClient.GetRowCellValue(grVwVerifyClient.FocusedRowHandle, "CCLIENTCODE")).Trim
+                vName = Convert.ToString(grVwVerifyClient.GetRowCellValue(grVwVerifyClient.FocusedRowHandle, "CCLIENTNAME")).Trim
 
                 clsd.ctxtClientCode.Text = vcode
                 clsd.ctxtClientName.Text = vName

@@ -148,7 +148,7 @@ Partial Public Class frmClientVerify
         Dim lsSql As String = "select cEmpCode from userdetails where cempcode='" + ctxtMaker.Text.Trim().Replace("'", "''") + "' "
         If gnClntDbCon = "CO" Then
             gcVerifierId = CStr(Rnd())
-            lsSql = lsSql & " and nmakerid='" & gcVerifierId
+            lsSql = lsSql & " and nmakerid='" & gcVerifierId & "'"
             Logger.WriteLog(LogCategory.Information, "ctxtMaker_Validating" & lsSql)
             lsSql = CommonCryptoEngine.EncryptSql(lsSql, "ENCRYPTION_KEY_PLACEHOLDER")
             Logger.WriteLog(LogCategory.Information, "ctxtMaker_Validating" & lsSql)
@@ -175,8 +175,8 @@ Partial Public Class frmClientVerify
                     Dim lcClntCode As String = ""
                     Dim lcClntname As String = ""
 
-                    lcClntCode = grVwVerifyClient.GetRowCellValue(grVwVerifyClient.FocusedRowHandle, "CClientCode").ToString.Trim()
-                    lcClntname = grVwVerifyClient.GetRowCellValue(grVwVerifyClient.FocusedRowHandle, "CClientname").ToString.Trim()
+                    lcClntCode = Convert.ToString(grVwVerifyClient.GetRowCellValue(grVwVerifyClient.FocusedRowHandle, "CClientCode")).Trim()
+                    lcClntname = Convert.ToString(grVwVerifyClient.GetRowCellValue(grVwVerifyClient.FocusedRowHandle, "CClientname")).Trim()
 
                     .ctxtClientCode.Text = lcClntCode
                     .ctxtClientName.Text = lcClntname
