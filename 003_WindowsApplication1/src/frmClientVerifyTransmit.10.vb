@@ -79,7 +79,7 @@ Partial Public Class frmClientVerifyTransmit
                 newsql &= "ps.SIGNATURECOORDINATE )RetVal"
                 newsql &= " FROM POASIGNATURE ps "
                 newsql &= " Where PS.PAYINNO='" & lPayinseqno & "'"
-                newsql &= " AND nvl(ps.SRNO,'1')='" & " '"
+                newsql &= " AND nvl(ps.SRNO,'1')='" & strSrNo & "'"
 
                 ' When decryptSql is 1, the plain query is logged and then replaced by its
                 ' encrypted text. The same flag is passed to GetSignatureData with the query, so
@@ -116,7 +116,7 @@ Partial Public Class frmClientVerifyTransmit
                     newsql &= "ps.SIGNATURECOORDINATE )RetVal"
                     newsql &= " FROM POASIGNATURE ps "
                     newsql &= " Where PS.PAYINNO='" & lPayinseqno & "'"
-                    newsql &= " AND nvl(ps.SRNO,'1')='" & " '"
+                    newsql &= " AND nvl(ps.SRNO,'1')='" & strSrNo & "'"
 
                     If clsMain.decryptSql = 1 Then
                         clsMain.pubRandomString = Rnd()
@@ -149,7 +149,7 @@ Partial Public Class frmClientVerifyTransmit
                     newsql &= "ps.SIGNATURECOORDINATE )RetVal"
                     newsql &= " FROM POASIGNATURE ps "
                     newsql &= " Where PS.PAYINNO='" & lPayinseqno & "'"
-                    newsql &= " AND nvl(ps.SRNO,'1')='" & " '"
+                    newsql &= " AND nvl(ps.SRNO,'1')='" & strSrNo & "'"
 
                     If clsMain.decryptSql = 1 Then
                         clsMain.pubRandomString = Rnd()
@@ -259,11 +259,8 @@ Partial Public Class frmClientVerifyTransmit
 
                 Dim res As DialogResult = frm.ShowDialog(Me)
                 If frm.pcSearchRetString <> "" Then
-                    ' This assumes the search returns at least two pipe-separated fields. With
-                    ' fewer, a1(1) throws and there is no handler here.
                     Dim a1() As String = Split(frm.pcSearchRetString, "|", , CompareMethod.Text)
-                    grVwVerifyClient.SetRowCellValue(grVwVerifyClient.FocusedRowHandle, "SEQNO", a1(0))
-                    grVwVerifyClient.SetRowCellValue(grVwVerifyClient.FocusedRowHandle, "SCRIPCODE", a1(1))
+                    grVwVerifyClient.SetRowCellValue(grVwVerifyClient.FocusedRowHandle, "SCRIPCODE", a1(0))
                 End If
             End If
             frm.Dispose()
