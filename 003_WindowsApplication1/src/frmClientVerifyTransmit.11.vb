@@ -29,16 +29,18 @@ Partial Public Class frmClientVerifyTransmit
                         Sql &= " JOIN BORDERTRADEDATA bData ON bData.TRADEDATAID = tDataVerify.transactionid"
                         If mClientType = "CDSL" Then
                             Sql &= " WHERE Verified ='0'"
+                        Else
+                            Sql &= " WHERE Verified is null"
                         End If
-                        Sql &= " WHERE Verified is null"
 
                     Else
                         Sql &= " SELECT  DISTINCT 'Verify Pan' As Description"
                         Sql &= " FROM TRADEDATA tDataVerify "
                         If mClientType = "CDSL" Then
                             Sql &= " WHERE Verified ='0'"
+                        Else
+                            Sql &= " WHERE Verified is null"
                         End If
-                        Sql &= " WHERE Verified is null"
 
                     End If
                     ' Rnd() adds a different number after the salt marker on each call, so the
