@@ -236,6 +236,8 @@ Partial Public Class frmClientVerifyTransmit
                                 loEmail.Subject = "Brimelin Client Verify - Final Authorisation " & maker
                                 loEmail.Body = mainmailbody
                                 loSmtpClient.Send(loEmail)
+                                loEmail.Dispose()
+                                loSmtpClient.Dispose()
                                 ' Counts sent messages, one per row, not one per recipient.
                                 lcbocountno = lcbocountno + 1
                             End If
@@ -245,6 +247,7 @@ Partial Public Class frmClientVerifyTransmit
                             makertrnid = ""
                             email = ""
                             mainmailbody = ""
+                            address = ""
                         Next
                         WaitForm.Instance("Please Wait", Nothing) = False
                         ' The success message appears only if at least one mail was sent. When no
@@ -256,6 +259,7 @@ Partial Public Class frmClientVerifyTransmit
                 End Select
             End If
         Catch ex As Exception
+            WaitForm.Instance("Please Wait", Nothing) = False
             SaveErrorLog(ex, Me)
         End Try
 
