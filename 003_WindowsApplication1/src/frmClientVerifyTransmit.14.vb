@@ -45,6 +45,7 @@ Partial Public Class frmClientVerifyTransmit
 
                 If File.Exists(Filename) Then
                     input = File.OpenText(Filename)
+                    Try
                     ' Reading ends when ReadLine returns Nothing at end of file. Every line before
                     ' that is parsed.
                     Do
@@ -65,8 +66,11 @@ Partial Public Class frmClientVerifyTransmit
                         nextsearchpos = InStr(line.Substring(startpos), "|", CompareMethod.Text)
                         nextnextsearchpos = InStr(line.Substring(startpos + nextsearchpos), "|", CompareMethod.Text)
                         ' Each line needs at least three pipes. With fewer, InStr returns 0 and
-                        ' Substring gets a length of -1. Offsets come from the untrimmed line but
+                        ' the line is skipped. Offsets come from the untrimmed line but
                         ' are applied to Trim(line), so lines must not start with spaces.
+                        If startpos = 0 OrElse nextsearchpos = 0 OrElse nextnextsearchpos = 0 Then
+                            Continue Do
+                        End If
                         tidcode = Trim(line).Substring(0, startpos - 1)
                         instype = Trim(line).Substring(startpos, nextsearchpos - 1)
                         fstatus = Trim(line).Substring(startpos + nextsearchpos, nextnextsearchpos - 1)
@@ -115,7 +119,9 @@ Partial Public Class frmClientVerifyTransmit
 
                         End If
                     Loop While (line IsNot Nothing)
-                    input.Close()
+                    Finally
+                        input.Close()
+                    End Try
                     If Trim(msg) <> "" Then
                         ' All unmatched codes are listed one per line in a single message after
                         ' the whole file is read.
