@@ -89,7 +89,7 @@ Partial Public Class frmClientVerifyTransmit
                 .Add("" & ls_FileStatus)
                 .Add("")
                 .Add("")
-                If gc_DbUser.Trim = "" Then
+                If gc_DbUser.Trim <> "" Then
                     If Not (gc_DbUser.Trim.Length < 6) Then
                         .Add("" & gc_DbUser.Substring(0, 6))
                     Else
@@ -111,6 +111,8 @@ Partial Public Class frmClientVerifyTransmit
                 ProcResult = gc_OracleCommon.ImpExecProcCommand("P_CLIENT_VERIFY", usrList_tmp, gc_DbUser, gc_DbPass, gs_DataBaseLink(0), 1)
             Catch ex As Exception
                 ErrMessage = ex.Message
+                XtraMessageBox.Show(Me, ex.Message, "系统提示 - [" & Me.Text, MessageBoxButtons.OK)
+                Exit Sub
             End Try
 
             DrCount = 0
@@ -190,7 +192,9 @@ Partial Public Class frmClientVerifyTransmit
             If UCase(RemoteFile) <> UCase(LocalFile) Then
                 bChanged = True
                 Dim bDownload As Boolean = FtpDownload(RemoteFile, LocalFile)
-                Dim bDelete As Boolean = FtpDelete(RemoteFile)
+                If bDownload Then
+                    Dim bDelete As Boolean = FtpDelete(RemoteFile)
+                End If
             End If
 
             strrarFile = g_LocalPath & "\" & m_FileName
@@ -198,7 +202,7 @@ Partial Public Class frmClientVerifyTransmit
             strTmpFile = m_FileName & ""
             strrarFilePath = g_LocalPath & "" & strTmpFile
 
-            File.Copy(strrarFile, strInfoFile)
+            File.Copy(strrarFile, strInfoFile, True)
 
             File.Copy(strrarFile, strrarFilePath, True)
 
@@ -236,6 +240,7 @@ Partial Public Class frmClientVerifyTransmit
 
             Dim strQuery As String
             Dim strCopyFile As String
+            Dim downloadedFiles As New ArrayList
 
             For jj As Integer = 0 To usrList_tmp1.Count - 1
                 m_FileName = usrList_tmp1(jj).ToString
@@ -253,9 +258,12 @@ Partial Public Class frmClientVerifyTransmit
                     Continue For
                 End If
 
-                FtpDownload(RemoteFile, LocalFile)
+                If Not FtpDownload(RemoteFile, LocalFile) Then
+                    Continue For
+                End If
 
                 My.Computer.FileSystem.CopyFile(strQuery, strCopyFile)
+                downloadedFiles.Add(m_FileName)
 
             Next
 
@@ -271,7 +279,9 @@ Partial Public Class frmClientVerifyTransmit
 
                 Dim bUploaded As Boolean = FtpUpload(strUpFile, gc_FtpRoot, Nothing, Nothing, gc_FtpPort, "SRC\" & ncfile & "\")
 
-                Dim bDeleted As Boolean = FtpDelete(RemoteFile)
+                If bUploaded AndAlso downloadedFiles.Contains(m_FileName) Then
+                    Dim bDeleted As Boolean = FtpDelete(RemoteFile)
+                End If
 
             Next
 
@@ -302,7 +312,7 @@ Partial Public Class frmClientVerifyTransmit
             strSql = strSql & ""
             strSql = strSql & ""
             strSql = strSql & ""
-            strSql = strSql & "" & gc_FtpRoot.Substring(6, 11) & "" & gc_FtpPort & "" & gc_FtpUser & "" & gc_FtpPass & ""
+            strSql = strSql & "" & Mid(gc_FtpRoot, 7, 11) & "" & gc_FtpPort & "" & gc_FtpUser & "" & gc_FtpPass & ""
             strSql = strSql & ""
             strSql = strSql & ""
             strSql = strSql & "" & charfile & ""
