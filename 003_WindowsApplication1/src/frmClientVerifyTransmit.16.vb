@@ -20,10 +20,11 @@ Partial Public Class frmClientVerifyTransmit
         If IO.File.Exists(clsInfo.NotesReportsExe) = False Then
             Dim r As Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Reports Not Loaded...Please Call I.T.", Me.Text)
         Else
-            Dim myprocess As New Process()
-            myprocess.StartInfo.FileName = clsInfo.NotesReportsExe
-            myprocess.StartInfo.Arguments = Args
-            myprocess.Start()
+            Using myprocess As New Process()
+                myprocess.StartInfo.FileName = clsInfo.NotesReportsExe
+                myprocess.StartInfo.Arguments = Args
+                myprocess.Start()
+            End Using
         End If
     End Sub
 
