@@ -211,7 +211,7 @@ Partial Public Class frmClientVerifyTransmit
         dtVerifyClient = Integration.clsDataAccess.GetDataTable(strSql, Integration.clsCompany.strCompanyCode, Integration.clsCompany.strUserCode, Integration.clsCompany.arrDatabases(0), err, Integration.clsCompany.strConnectionMode)
         ' The status rows must be rewritten before the table is bound at the DataSource
         ' assignment, so the grid shows the replaced values without a refresh.
-        If Integration.clsCompany.strShowStatus = Integration.clsMarkers.GetValue(2193) Then
+        If Integration.clsCompany.strShowStatus = Integration.clsMarkers.GetValue(2193) AndAlso Not dtVerifyClient Is Nothing Then
             For index = 0 To dtVerifyClient.Rows.Count - 1
                 Dim opgeno As String = dtVerifyClient.Rows(index).Item(Integration.clsMarkers.GetValue(1374463)).ToString
                 Dim statusid As String = dtVerifyClient.Rows(index).Item(Integration.clsMarkers.GetValue(1374546)).ToString
@@ -334,7 +334,7 @@ Partial Public Class frmClientVerifyTransmit
             grConVerifyClient.DataSource = Nothing
         End If
         ' The count is read from dtVerifyClient even when the grid was cleared above.
-        Dim val As String = dtVerifyClient.Rows.Count.ToString
+        Dim val As String = If(dtVerifyClient Is Nothing, "0", dtVerifyClient.Rows.Count.ToString)
         lblText1.Text = Integration.clsMarkers.GetValue(1818588) & val
         ' The second label and mncount restart at zero on every load.
         lblText2.Text = Integration.clsMarkers.GetValue(1815275) & 0
@@ -346,6 +346,7 @@ Partial Public Class frmClientVerifyTransmit
         cmdExit.Enabled = True
         ' Captions are set on the DataTable columns, not the grid columns. Each name must exist in
         ' the result, and the status captions follow the same strShowStatus rule.
+        If Not dtVerifyClient Is Nothing Then
         dtVerifyClient.Columns(Integration.clsMarkers.GetValue(1374311)).Caption = Integration.clsMarkers.GetValue(1374288)
         dtVerifyClient.Columns(Integration.clsMarkers.GetValue(1374388)).Caption = Integration.clsMarkers.GetValue(1374365)
         dtVerifyClient.Columns(Integration.clsMarkers.GetValue(1812777)).Caption = Integration.clsMarkers.GetValue(1120939)
@@ -365,6 +366,7 @@ Partial Public Class frmClientVerifyTransmit
         If Integration.clsCompany.strShowStatus = Integration.clsMarkers.GetValue(2193) Then
             dtVerifyClient.Columns(Integration.clsMarkers.GetValue(1813252)).Caption = Integration.clsMarkers.GetValue(65480)
             dtVerifyClient.Columns(Integration.clsMarkers.GetValue(1813294)).Caption = Integration.clsMarkers.GetValue(1813269)
+        End If
         End If
         ' Back-office reference query. In date mode with both dates filled it adds a date
         ' condition; in the other mode it always adds fragment 3724874 instead. This differs from
@@ -438,8 +440,9 @@ Partial Public Class frmClientVerifyTransmit
 
         dtBackOffice = Integration.clsDataAccess.GetDataTable(strSql, Integration.clsCompany.strCompanyCode, Integration.clsCompany.strUserCode, Integration.clsCompany.arrDatabases(0), err, Integration.clsCompany.strConnectionMode)
 
-        ' Reference grids are bound only when rows come back. An empty or missing result leaves
-        ' their previous DataSource in place, unlike the verification grid.
+        ' Reference grids are bound only when rows come back. An empty or missing result clears
+        ' their DataSource, like the verification grid.
+        GrConLDBackOffice.DataSource = Nothing
         If Not dtBackOffice Is Nothing Then
             If dtBackOffice.Rows.Count > 0 Then
                 GrConLDBackOffice.DataSource = dtBackOffice.DefaultView
@@ -528,6 +531,7 @@ Partial Public Class frmClientVerifyTransmit
         dtCDSL = Integration.clsDataAccess.GetDataTable(strSql, Integration.clsCompany.strCompanyCode, Integration.clsCompany.strUserCode, Integration.clsCompany.arrDatabases(0), err, Integration.clsCompany.strConnectionMode)
 
         ' The CDSL grid is bound and formatted only when the result has rows.
+        GrConLDCDSL.DataSource = Nothing
         If Not dtCDSL Is Nothing Then
             If dtCDSL.Rows.Count > 0 Then
                 GrConLDCDSL.DataSource = dtCDSL.DefaultView
@@ -612,6 +616,7 @@ Partial Public Class frmClientVerifyTransmit
         dtNSDL = Integration.clsDataAccess.GetDataTable(strSql, Integration.clsCompany.strCompanyCode, Integration.clsCompany.strUserCode, Integration.clsCompany.arrDatabases(0), err, Integration.clsCompany.strConnectionMode)
 
         ' The NSDL grid is bound and formatted only when the result has rows.
+        GrConLDNSDL.DataSource = Nothing
         If Not dtNSDL Is Nothing Then
             If dtNSDL.Rows.Count > 0 Then
                 GrConLDNSDL.DataSource = dtNSDL.DefaultView
