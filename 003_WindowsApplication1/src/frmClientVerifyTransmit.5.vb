@@ -135,7 +135,7 @@ Partial Public Class frmClientVerifyTransmit
 
         ' The For bound is read once at the start, and this loop only rewrites cell values.
         ' Changing the row count inside it would desynchronise the index.
-        If gblnEntityValidator = AppStrings.GetString(2193) Then
+        If gblnEntityValidator = AppStrings.GetString(2193) AndAlso Not dtConDataSet Is Nothing Then
             For i As Integer = 0 To dtConDataSet.Rows.Count - 1
                 Dim strClientId As String = dtConDataSet.Rows(i)(AppStrings.GetString(1374463)).ToString()
                 Dim strUpdatedStatus As String = dtConDataSet.Rows(i)("Updated_Status").ToString()
@@ -274,7 +274,7 @@ Partial Public Class frmClientVerifyTransmit
 
         ' The total is the row count of the data table. Rows later hidden by the auto-filter row
         ' are still counted.
-        strCount = dtConDataSet.Rows.Count.ToString
+        strCount = If(dtConDataSet Is Nothing, "0", dtConDataSet.Rows.Count.ToString)
         lblText1.Text = "Total Record(s) : " & strCount
         lblText2.Text = "Selected Record(s) : " & 0
         mncount = 0
@@ -287,6 +287,7 @@ Partial Public Class frmClientVerifyTransmit
 
         ' These captions are set on the DataTable columns, not on the grid columns configured
         ' above.
+        If Not dtConDataSet Is Nothing Then
         dtConDataSet.Columns("MCUC_ID").Caption = "Client_Id"
         dtConDataSet.Columns("MC_NAME").Caption = "Client Name"
         dtConDataSet.Columns(AppStrings.GetString(1366757)).Caption = AppStrings.GetString(65495)
@@ -300,6 +301,7 @@ Partial Public Class frmClientVerifyTransmit
         If gblnEntityValidator = AppStrings.GetString(2193) Then
             dtConDataSet.Columns(AppStrings.GetString(1813252)).Caption = AppStrings.GetString(65480)
             dtConDataSet.Columns(AppStrings.GetString(1813294)).Caption = AppStrings.GetString(1813269)
+        End If
         End If
 
         ' This is the back-office query. It uses the same gblnCompanyRec and leOption choices as
@@ -318,10 +320,11 @@ Partial Public Class frmClientVerifyTransmit
             CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Debug, AppStrings.GetString(38089) & tempstringENH)
         End If
 
-        ' A missing or empty result leaves GrConLDBackOffice bound to whatever it held before.
-        ' Unlike the main grid, it is not cleared.
+        ' A missing or empty result leaves GrConLDBackOffice unbound.
+        ' Like the main grid, it is cleared.
         dtLDBackOffice = MngGeneric.getData(tempstringENH, CommonStringKey, OracleKey, g_CCMServerURL(0), strError, gSqlEncryption)
 
+        GrConLDBackOffice.DataSource = Nothing
         If Not dtLDBackOffice Is Nothing Then
             If dtLDBackOffice.Rows.Count > 0 Then
 
@@ -374,6 +377,7 @@ Partial Public Class frmClientVerifyTransmit
         ' ends, only the token of the last query is left.
         dt_CDSL = MngGeneric.getData(tempstringENH, CommonStringKey, OracleKey, g_CCMServerURL(0), strError, gSqlEncryption)
 
+        GrConLDCDSL.DataSource = Nothing
         If Not dt_CDSL Is Nothing Then
             If dt_CDSL.Rows.Count > 0 Then
                 GrConLDCDSL.DataSource = dt_CDSL.DefaultView
@@ -420,10 +424,11 @@ Partial Public Class frmClientVerifyTransmit
             CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Debug, AppStrings.GetString(38089) & tempstringENH)
         End If
 
-        ' As with the other related grids, GrConLDNSDL keeps its previous DataSource when the
+        ' As with the other related grids, GrConLDNSDL is left unbound when the
         ' result is missing or empty.
         dt_NSDL = MngGeneric.getData(tempstringENH, CommonStringKey, OracleKey, g_CCMServerURL(0), strError, gSqlEncryption)
 
+        GrConLDNSDL.DataSource = Nothing
         If Not dt_NSDL Is Nothing Then
             If dt_NSDL.Rows.Count > 0 Then
                 GrConLDNSDL.DataSource = dt_NSDL.DefaultView
