@@ -167,7 +167,7 @@ Partial Public Class frmClientVerifyTransmit
             dtVerifyClient = clsDBO.OracleDataTable(strSQL, gblConnString, gblSessionID, gblServiceURL(0), strError, gblEncryptSQL)
             ' For this user only, each row whose CCM_ID is 2 gets a separate name lookup. That is
             ' one round trip per matching row.
-            If gblUser = "BRIMELIN" Then
+            If gblUser = "BRIMELIN" AndAlso Not dtVerifyClient Is Nothing Then
                 Dim mGuardianID As String
                 Dim mVerifyID As String
                 Dim mOldValue As String
@@ -190,9 +190,9 @@ Partial Public Class frmClientVerifyTransmit
                         End If
                         Dim objValidate As New clsValidate
                         mClientName = objValidate.GetRecord(strSQL, gblEncryptSQL)
-                        ' The looked-up client name is written into HUD_1_AMT and replaces the
+                        ' The looked-up client name is written into CLIENT_NAME and replaces the
                         ' value read from the query.
-                        dtVerifyClient.Rows(cnt).Item("HUD_1_AMT") = mClientName
+                        dtVerifyClient.Rows(cnt).Item("CLIENT_NAME") = mClientName
                     End If
                 Next
             End If
@@ -275,7 +275,7 @@ Partial Public Class frmClientVerifyTransmit
             Dim strRowCount As String
             ' Both counters are reset on every load. The number moving to the new CCM starts at 0
             ' together with mncount.
-            strRowCount = dtVerifyClient.Rows.Count.ToString()
+            strRowCount = If(dtVerifyClient Is Nothing, "0", dtVerifyClient.Rows.Count.ToString())
             lblText1.Text = "Number of Clients that belong to this CCM : " & strRowCount
             lblText2.Text = "Number of Clients that will move to New CCM : " & CStr(0)
             mncount = 0
@@ -287,6 +287,7 @@ Partial Public Class frmClientVerifyTransmit
             cmdExit.Enabled = True
             ' Each column named here must exist in the result. A missing name throws, and the
             ' Catch then skips the three lookup grids below.
+            If Not dtVerifyClient Is Nothing Then
             dtVerifyClient.Columns("CLIENT_GUARDIAN_ID").Caption = ""
             dtVerifyClient.Columns("PAID_BY_EST").Caption = ""
             dtVerifyClient.Columns("").Caption = ""
@@ -301,6 +302,7 @@ Partial Public Class frmClientVerifyTransmit
             If gblUser = "BRIMELIN" Then
                 dtVerifyClient.Columns("PAYMENT_TYPE").Caption = ""
                 dtVerifyClient.Columns("DEBT_CURRENT_AMT").Caption = ""
+            End If
             End If
             strSQL = String.Empty
             strSQL &= ""
