@@ -48,7 +48,7 @@ Partial Public Class frmClientVerifyTransmit
                 ' This scalar subquery must find at most one verify-master row per client code, or
                 ' Oracle raises a single-row subquery error. DECODE maps 0 to 'System Matching'
                 ' and any other value, including NULL, to 'Manually Matched'.
-                strSQL = strSQL & "(select decode(ldi_matching_by,0,'System Matching','Manually Matched') FROM tdb_ld_verify_master where ldi_client_code=ldmaster.ldi_client_code)  AS LDI_MATCHING_BY, "
+                strSQL = strSQL & "(select decode(ldi_matching_by,0,'System Matching','Manually Matched') FROM tdb_ld_verify_master where ldi_client_code=ldmaster.ldi_client_code AND ROWNUM = 1)  AS LDI_MATCHING_BY, "
                 strSQL = strSQL & "ldmaster.LDI_ACTION_TYPE AS LDI_ACTION_TYPE "
                 ' (+) is an Oracle outer join, so a verify record with no creation row is still
                 ' listed, with a NULL client name.
@@ -63,14 +63,17 @@ Partial Public Class frmClientVerifyTransmit
             Else
                 strSQL = "SELECT "
                 strSQL = strSQL & "LDMASTER.LDI_MATCH_CLIENT_CODE AS LDI_MATCH_CLIENT_CODE, "
+                If gv_objParameters(16) = "1" Then strSQL = strSQL & "NULL AS LDI_FILLER1, "
                 ' NVL turns a missing name into a single space, so this column is never NULL in
                 ' the first half.
                 strSQL = strSQL & "NVL(B.LDI_CLIENT_NAME,' ') AS LDI_CLIENT_NAME, "
                 strSQL = strSQL & "LDMASTER.LDI_VERIFY_BY AS LDI_VERIFY_BY, "
                 strSQL = strSQL & "LDMASTER.LDI_VERIFY_DT AS LDI_VERIFY_DT, "
                 strSQL = strSQL & "LDMASTER.LDI_CLIENT_CODE AS LDI_CLIENT_CODE, "
-                strSQL = strSQL & "(select decode(ldi_matching_by,0,'System Matching','Manually Matched') FROM tdb_ld_verify_master where ldi_client_code=ldmaster.ldi_client_code) AS LDI_MATCHING_BY, "
+                If gv_strCmbaYn = "Y" Then strSQL = strSQL & "NULL AS LDI_CMBA_FLAG, "
+                strSQL = strSQL & "(select decode(ldi_matching_by,0,'System Matching','Manually Matched') FROM tdb_ld_verify_master where ldi_client_code=ldmaster.ldi_client_code AND ROWNUM = 1) AS LDI_MATCHING_BY, "
                 strSQL = strSQL & "ldmaster.ldi_action_type AS LDI_ACTION_TYPE "
+                If gv_strCmbaYn = "Y" Then strSQL = strSQL & ", NULL AS LDI_CMBA_NAME, NULL AS LDI_CMBA_CODE, NULL AS LDI_IS_CMBA_CLIENT "
                 strSQL = strSQL & "FROM tdb_ld_verify_master LDMASTER, "
                 strSQL = strSQL & "TDB_CDSL_CREATION B "
                 strSQL = strSQL & "WHERE LDMASTER.LDI_CLIENT_CODE=B.LDI_CLIENT_CODE(+) "
@@ -171,7 +174,7 @@ Partial Public Class frmClientVerifyTransmit
 
             ' The transfer-upload flag is looked up per row only when CMBA is on, with one server
             ' round trip per qualifying row.
-            If gv_strCmbaYn = "Y" Then
+            If gv_strCmbaYn = "Y" AndAlso dtConVerifyClient IsNot Nothing Then
                 For intRow As Integer = 0 To dtConVerifyClient.Rows.Count - 1
                     Dim strClientCode As String = dtConVerifyClient.Rows(intRow)(ClientLevel.verificationUpload.ldi_client_code).ToString
                     Dim strCdslOrNsdl As String = dtConVerifyClient.Rows(intRow)(ClientLevel.verificationUpload.LDI_CDSLORNSDL).ToString
@@ -211,6 +214,7 @@ Partial Public Class frmClientVerifyTransmit
                     ' BeginUpdate/EndUpdate batch the column changes into one layout pass, so
                     ' every path between them must reach EndUpdate.
                     grConVerifyClient.BeginUpdate()
+                    Try
 
                     With grVwVerifyClient
                         .Columns(ClientLevel.verificationUpload.CLMT_CLIENTCODE).OptionsColumn.AllowEdit = False
@@ -276,14 +280,16 @@ Partial Public Class frmClientVerifyTransmit
 
                     grVwVerifyClient.OptionsView.ShowAutoFilterRow = True
 
-                    grConVerifyClient.EndUpdate()
+                    Finally
+                        grConVerifyClient.EndUpdate()
+                    End Try
                 Else
                     grConVerifyClient.DataSource = Nothing
                 End If
             Else
                 grConVerifyClient.DataSource = Nothing
             End If
-            Dim strcnt As String = dtConVerifyClient.Rows.Count.ToString
+            Dim strcnt As String = If(dtConVerifyClient Is Nothing, "0", dtConVerifyClient.Rows.Count.ToString)
             lblText1.Text = "Con. Transfer/Upload Count: " & strcnt
             ' The success counter starts at 0 on every fill. mncount is reset with it so the label
             ' and the counter agree.
@@ -295,6 +301,7 @@ Partial Public Class frmClientVerifyTransmit
             cmdSave.Enabled = True
             cmdExcel.Enabled = True
             cmdExit.Enabled = True
+            If dtConVerifyClient IsNot Nothing Then
             dtConVerifyClient.Columns(ClientLevel.verificationUpload.CLMT_CLIENTCODE).Caption = "Client Code"
             dtConVerifyClient.Columns(ClientLevel.verificationUpload.LDI_CLIENTNAME).Caption = "Client Name"
             dtConVerifyClient.Columns(ClientLevel.verificationUpload.MATCHCLIENTCODE).Caption = "Match Client Code"
@@ -310,6 +317,7 @@ Partial Public Class frmClientVerifyTransmit
             If gv_strCmbaYn = "Y" Then
                 dtConVerifyClient.Columns(ClientLevel.verificationUpload.LDI_CMBA_NAME).Caption = "Group Name"
                 dtConVerifyClient.Columns(ClientLevel.verificationUpload.LDI_CMBA_CODE).Caption = "Group Client Code"
+            End If
             End If
 
             strSQL = String.Empty
