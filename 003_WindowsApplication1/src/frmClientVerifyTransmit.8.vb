@@ -46,7 +46,7 @@ Partial Public Class frmClientVerifyTransmit
                 ' The non-administrator list also requires MakerCommentF='1' and a MakerValidFor
                 ' of a single space.
                 sql += "WHERE A.MakerCommentF='1' AND A.MakerValidFor=' ' AND A.VerifiedBy=' ' AND A.Created_By=B.UID " + vbCrLf
-                sql += "WHERE A.VerificationRequired='1' AND A.VerifiedBy=' ' AND A.Created_By=B.UID " + vbCrLf
+                sql += "AND A.VerificationRequired='1' AND A.VerifiedBy=' ' AND A.Created_By=B.UID " + vbCrLf
                 sql += "AND A.UID=D.PRODUCTID AND B.AUTHORIZEDBY=C.UID AND D.CLIENTCODE=E.CLIENTCODE AND E.CTYPE=F.CTYPE AND A.CLICODE=G.LEDGERCODE AND A.SalesExecUID=H.UID" + vbCrLf
                 sql += ""
                 If globalStuff.gblUserName = User.Administrator Then sql += ""
@@ -115,7 +115,7 @@ Partial Public Class frmClientVerifyTransmit
                 If globalStuff.gblParams(16) = "" Then sql += ""
                 sql += "FROM TBLCLIENTMASTER A,STAFFLOGIN B,TBLUSERMST C,TBLLEGALDOCCLIENT D,TBLNMFCLITYPE E,TBLNMFCLITYPEMST F,FINANCIALLEDGER G,TBLUSERMST H " + vbCrLf
                 sql += "WHERE ((A.MakerCommentF='2' AND A.MakerValidFor<>'Bad Reference') OR A.MakerCommentF='3') AND A.MakerValidFor=' ' AND A.VerifiedBy<>' ' AND A.Created_By=B.UID " + vbCrLf
-                sql += "WHERE A.VerificationRequired='1' AND A.VerifiedBy=' ' AND A.Created_By=B.UID " + vbCrLf
+                sql += "AND A.VerificationRequired='1' AND A.VerifiedBy<>' ' AND A.Created_By=B.UID " + vbCrLf
                 sql += "AND A.UID=D.PRODUCTID AND B.AUTHORIZEDBY=C.UID AND D.CLIENTCODE=E.CLIENTCODE AND E.CTYPE=F.CTYPE AND A.CLICODE=G.LEDGERCODE AND A.SalesExecUID=H.UID" + vbCrLf
                 sql += ""
                 If globalStuff.gblUserName = User.Administrator Then sql += ""
@@ -184,7 +184,7 @@ Partial Public Class frmClientVerifyTransmit
 
         ' For the administrator, each row of client type 2 has its comment replaced by the newest
         ' comment from TBLCLIENTCOMMENTSD. That lookup costs one extra query per such row.
-        If globalStuff.gblUserName = User.Administrator Then
+        If globalStuff.gblUserName = User.Administrator AndAlso dtGetData IsNot Nothing Then
             Dim i As Integer
 
             For i = 0 To dtGetData.Rows.Count - 1
@@ -307,7 +307,7 @@ Partial Public Class frmClientVerifyTransmit
             grConVerifyClient.DataSource = Nothing
         End If
 
-        Dim ZongC = dtGetData.Rows.Count.ToString
+        Dim ZongC = If(dtGetData IsNot Nothing, dtGetData.Rows.Count.ToString, "0")
 
         lblText1.Text = "Total Rows: " + ZongC
         ' The marked-row label and mncount are both reset to zero, because a fresh load clears any
@@ -324,6 +324,7 @@ Partial Public Class frmClientVerifyTransmit
 
         ' Captions are set on the DataTable columns, and the bound grid takes its headers from
         ' them.
+        If dtGetData IsNot Nothing Then
         dtGetData.Columns(OVETransmitColumn.Uid).Caption = OVETransmitHeader.Uid
         dtGetData.Columns(OVETransmitColumn.Clicode).Caption = OVETransmitHeader.Clicode
         dtGetData.Columns(OVETransmitColumn.Verifier).Caption = OVETransmitHeader.Verifier
@@ -339,6 +340,7 @@ Partial Public Class frmClientVerifyTransmit
         dtGetData.Columns(OVETransmitColumn.StaffName).Caption = OVETransmitHeader.StaffName
         dtGetData.Columns(OVETransmitColumn.Comments).Caption = OVETransmitHeader.Comments
         dtGetData.Columns(OVETransmitColumn.Status).Caption = OVETransmitHeader.Status
+        End If
 
         ' The outer COUNT counts only pending rows that survive all the joins. The inner subquery
         ' counts every pending row in TBLCLIENTMASTER without them. A gap between the two values
@@ -439,7 +441,6 @@ Partial Public Class frmClientVerifyTransmit
             ' The administrator's version excludes client types with GmtFlag '1'. The
             ' non-administrator version excludes GmtFlag '2'.
             sql += "AND K.GmtFlag<>'1') A WHERE ROWNUM=1 " + vbCrLf
-            sql += "ORDER BY A.UID"
             sql += ""
             sql += ""
             sql += ""
@@ -458,6 +459,7 @@ Partial Public Class frmClientVerifyTransmit
                 sql += ""
             End If
             sql += ""
+            sql += " ORDER BY A.UID"
         Else
             sql = String.Empty
             sql += "SELECT A.* " + vbCrLf
@@ -469,7 +471,6 @@ Partial Public Class frmClientVerifyTransmit
             sql += "FROM TBLCLIENTMASTER A,STAFFLOGIN B,TBLUSERMST C,TBLUSERMST D,TBLLEGALDOCCLIENT G,TBLPHONEDTL H,TBLNMFCLITYPE J,TBLNMFCLITYPEMST K,FINANCIALLEDGER L,TBLUSERMST I 	   " + vbCrLf
             sql += "WHERE A.Created_by=B.UID AND B.AUTHORIZEDBY=C.UID AND A.SalesExecUID=D.UID AND A.UID=G.PRODUCTID AND A.UID=H.PRODUCTID AND G.CLIENTCODE=J.CLIENTCODE AND J.CTYPE=K.CTYPE AND A.CLICODE=L.LEDGERCODE AND A.VERIFIEDBY=I.UID " + vbCrLf
             sql += "AND K.GmtFlag<>'2') A WHERE ROWNUM=1 " + vbCrLf
-            sql += "ORDER BY A.UID"
             sql += ""
             sql += ""
             sql += ""
@@ -487,6 +488,7 @@ Partial Public Class frmClientVerifyTransmit
                 sql += ""
             End If
             sql += ""
+            sql += " ORDER BY A.UID"
         End If
 
         If AllowEncryption = 1 Then
