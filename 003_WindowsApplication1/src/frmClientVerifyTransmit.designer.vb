@@ -1146,7 +1146,7 @@ Partial Class frmClientVerifyTransmit
         Me.GridColumn8.AppearanceHeader.Options.UseFont = True
         Me.GridColumn8.AppearanceHeader.Options.UseTextOptions = True
         Me.GridColumn8.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.GridColumn8.Caption = "Name"
+        Me.GridColumn8.Caption = "Common No "
         Me.GridColumn8.FieldName = "NCOMMONCLIENTNUMBER"
         Me.GridColumn8.Name = "GridColumn8"
         Me.GridColumn8.OptionsColumn.AllowEdit = False
