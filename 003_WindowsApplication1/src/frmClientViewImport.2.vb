@@ -51,6 +51,9 @@ Public Class frmClientViewImport
                 ' Every query above aliases a "Select" column, and this line needs it.
                 grvwClientViewImport.Columns("Select").ColumnEdit = loRepositoryItemCheckEdit
 
+            Else
+                grconClientViewImport.DataSource = Nothing
+                grconClientViewImport.DataSource = lodatatable
             End If
 
 
@@ -251,6 +254,8 @@ Public Class frmClientViewImport
             If FirmNumber = "" Then
 
                 XtraMessageBox.Show("Select Firm Type...", "ZENSATRO - " & Text, MessageBoxButtons.OK)
+                ObjWriter.Close()
+                System.IO.File.Delete(gcLocalOutPutFolder & "\" & lcFilename)
                 Exit Sub
 
             End If
@@ -263,6 +268,8 @@ Public Class frmClientViewImport
             Next
             If lcString = "" Then
                 XtraMessageBox.Show("Select client for import....", "ZENSATRO - " & Text, MessageBoxButtons.OK)
+                ObjWriter.Close()
+                System.IO.File.Delete(gcLocalOutPutFolder & "\" & lcFilename)
                 Exit Sub
             End If
             ' Drops the trailing comma left by the loop.
@@ -293,10 +300,9 @@ Public Class frmClientViewImport
 
         Dim lcResult As String = XtraMessageBox.Show("Do You Want To Import", "ZENSATRO - " & Text, MessageBoxButtons.YesNoCancel)
 
-        WaitForm.Instance("Importing...", Me) = True
-
         ' Only Yes runs the import. No and Cancel both skip it.
         If lcResult = vbYes Then
+            WaitForm.Instance("Importing...", Me) = True
             Try
 
                 Dim lcReturnMsg As String = String.Empty
@@ -384,13 +390,14 @@ Public Class frmClientViewImport
 
                 ' This second result is split on "~". A leading "99" takes the text after the
                 ' first "~" as the message and reloads the client grid. Anything else is shown as
-                ' is, yet True is still returned and the stats load.
+                ' is, and False is returned.
                 If lcString1.Substring(0, 2) = "99" Then
                     lcReturnMsg = strParam(1).Trim
                     loadSQLViewData(leAcctType.EditValue)
                 Else
                     lcReturnMsg = lcString1
                     ZensatroShowMessage(lcReturnMsg, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
+                    Return False
                 End If
             Else
                 lcReturnMsg = lcProcDb
