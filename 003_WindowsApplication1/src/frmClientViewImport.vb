@@ -39,7 +39,7 @@ Public Class frmClientViewImport
                 str = " "
             End If
             If cmboption.Text.Trim = "Print" Then
-                st = " select trans_id, filename, ' generating winlab for Printing ' as info, IMPORTER, DATA_TIME AS [datetime], Client_CODE as [client code], 'N' AS STATUS from chartmaster" & str & "where doc_flag=0 and trans_id in (select trans_id from chartmaster" & str & "where firmnumber='" & Replace(CStr(leFirmNumber.EditValue), "'", "''") & "')"
+                st = " select trans_id, filename, FIRMNUMBER, ' generating winlab for Printing ' as info, IMPORTER, DATA_TIME AS [datetime], Client_CODE as [client code], 'N' AS STATUS from chartmaster" & str & "where doc_flag=0 and trans_id in (select trans_id from chartmaster" & str & "where firmnumber='" & Replace(CStr(leFirmNumber.EditValue), "'", "''") & "')"
 
                 ' The account-type filter applies only to Print and is added after the subquery's
                 ' closing parenthesis, so it filters the outer select.
@@ -80,8 +80,8 @@ Public Class frmClientViewImport
 
             dtAcctTypes = GetDataTable(st, optSweetSpot)
 
-            ' On an empty result the grid stays bound to the previous rows.
-            If dtAcctTypes.Rows.Count > 0 Then
+            ' An empty result clears the grid.
+            If dtAcctTypes IsNot Nothing Then
                 grconClientViewImport.DataSource = Nothing
                 grconClientViewImport.DataSource = dtAcctTypes
                 ' The check editor maps "Y"/"N" to ticked/unticked. This matches the 'N' AS STATUS
@@ -300,8 +300,8 @@ Public Class frmClientViewImport
             savedialog = savedialog.Substring(0, savedialog.Length - 1)
         End If
         Dim res1 As String = DevExpress.XtraEditors.XtraMessageBox.Show("Save changes?", "Firm Setup" & Text, MessageBoxButtons.YesNoCancel)
-        WaitForm.Instance("Saving...", Me) = True
         If res1 = vbYes Then
+            WaitForm.Instance("Saving...", Me) = True
             Try
                 Dim _err As String = String.Empty
                 If Not prnt_Fax_holder_form(_err) Then
@@ -314,6 +314,7 @@ Public Class frmClientViewImport
                 WaitForm.Instance("Done", Nothing) = False
                 Dim res2 As DialogResult = ShowMessage(_err, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
             Catch ex As Exception
+                WaitForm.Instance("Done", Nothing) = False
                 ErrorMessage(ex, Me)
             End Try
         End If
@@ -388,10 +389,12 @@ Public Class frmClientViewImport
                     ' means no filter, as in cmdRefresh_Click.
                     Dim tObj As Object = getzerodata(leAcctType.EditValue)
                 Else
-                    ' A second-stage reply without OK is shown, but the function still returns
-                    ' True.
+                    ' A second-stage reply without OK is shown, and the function returns
+                    ' False.
                     tips_strg = ret
                     Dim resa As DialogResult = ShowMessage(tips_strg, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+                    prnt_Fax_holder_form = False
+                    Exit Function
                 End If
             Else
                 tips_strg = sda
@@ -411,7 +414,7 @@ Public Class frmClientViewImport
                 filetxt = 1
                 For r As Integer = 0 To grvwClientViewImport.RowCount - 1
 
-                    grvwClientViewImport.SetRowCellValue(r, "STATUS", 1)
+                    grvwClientViewImport.SetRowCellValue(r, "STATUS", "Y")
 
                 Next
 
@@ -420,7 +423,7 @@ Public Class frmClientViewImport
                 filetxt = 0
                 For r As Integer = 0 To grvwClientViewImport.RowCount - 1
 
-                    grvwClientViewImport.SetRowCellValue(r, "STATUS", 0)
+                    grvwClientViewImport.SetRowCellValue(r, "STATUS", "N")
 
                 Next
             End If
@@ -505,16 +508,18 @@ Public Class frmClientViewImport
             strSQL &= "SELECT 0 AS Code, '[Select Account Type]' AS Hdes UNION ALL "
             ' ORDER BY sorts the whole UNION ALL, so the placeholder's position depends on Code
             ' order.
-            strSQL &= "SELECT Code, Rtrim(Hdes) AS Hdes FROM LookUp WITH (Nolock) WHERE LookUp.Category = 'ACCOUNT TYPE' ORDER BY Code"
+            strSQL &= "SELECT Code, Rtrim(Hdes) AS Hdes FROM LookUp WITH (Nolock) WHERE LookUp.Category = 'ACCOUNT TYPE'"
 
             If optSweetSpot = "Y" Then
                 CHECKER = Rnd()
-                strSQL = strSQL & " and pcheck =" & CHECKER
+                strSQL = strSQL & " and pcheck =" & CHECKER & " ORDER BY Code"
 
                 Logger.WriteLog(LogCategory.DBLOCKING, "3.1 " & strSQL)
                 strSQL = CommonCryptoEngine.EncryptSql(strSQL, "YOUR-SQL-KEY")
 
                 Logger.WriteLog(LogCategory.DBLOCKING, "3.2 " & strSQL)
+            Else
+                strSQL &= " ORDER BY Code"
             End If
 
             Dim initResult As String = LookUpEditInit(leAcctType, strSQL, recover_files_path, g_server, g_database(0), Nothing, optSweetSpot)
