@@ -244,6 +244,7 @@ Public Class frmClientfranking
             ' On an empty result Refresh is enabled again and Save stays disabled, so nothing can
             ' be saved from an empty grid.
             If (moGridSet.Rows.Count = 0) Then
+                WaitForm.Instance("Loading...", Nothing) = False
                 If Saved = False Then
                     XtraMessageBox.Show("No Data found", "ZENSATRO - " & Me.Text)
                 End If
@@ -291,6 +292,7 @@ Public Class frmClientfranking
             End If
             WaitForm.Instance("Loading...", Nothing) = False
         Catch Excep As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             CatchOperations(Excep, Me)
             Exit Sub
         End Try
@@ -486,6 +488,7 @@ Public Class frmClientfranking
                 ' longer qualify.
                 Saved = True
                 RaiseEvent frmRefresh()
+                Saved = False
                 ' Ticked after the refresh, so it affects the next load only; this refresh still
                 ' uses the old filter.
                 nchkEntireDate.CheckState = CheckState.Checked
@@ -506,6 +509,7 @@ Public Class frmClientfranking
 
             End If
         Catch Excep As Exception
+            FSO.Close()
             CatchOperations(Excep, Me)
             Exit Sub
 

@@ -162,6 +162,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
             dtClientfranking = CCMService.LD_SELECT(strSQLString, gc_Modulecode, gc_UserId, gc_ConnectionInfo(0), strSQLcondition, gc_UserPwd)
             ' On an empty result the date criteria stay enabled so the search can be repeated.
             If dtClientfranking.Rows.Count = 0 Then
+                WaitForm.Instance() = False
                 If blnClosing = False Then
                     Dim arr As DialogResult = XtraMessageBox.Show("No records found", "CCM -" & Me.Text)
 
@@ -209,6 +210,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
             WaitForm.Instance() = False
         Catch ex As Exception
+            WaitForm.Instance() = False
             Call ShowError(ex, Me)
         End Try
     End Sub
@@ -360,8 +362,8 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
                 Dim strresult As String
                 With arr
                     Dim intTry As Integer = .Add("try")
-                    ' strFindArgument holds "Search" once a query has filled the grid.
-                    Dim intGroup As Integer = .Add("GROUPNO=" & strFindArgument)
+                    ' The group number is the one used for the search.
+                    Dim intGroup As Integer = .Add("GROUPNO=" & gc_GroupNumber)
                     .Add("COMPCODE=" & gc_Modulecode)
                     Dim intFile As Integer = .Add("FILENAME=" & tmpFilename)
                     Dim intConnection As Integer = .Add("DBCONNECTIONNAME=" & gc_DBConnectionName)
@@ -385,6 +387,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
                 ' blnClosing makes the following re-query skip the "No records found" message.
                 blnClosing = True
                 RaiseEvent Search_Click()
+                blnClosing = False
                 nchkEntireDate.CheckState = CheckState.Checked
 
             ElseIf intResult = MsgBoxResult.No Then
@@ -394,6 +397,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
                 nchkEntireDate.CheckState = CheckState.Checked
             End If
         Catch ex As Exception
+            writer.Close()
             Call ShowError(ex, Me)
         End Try
     End Sub
