@@ -22,6 +22,8 @@ Partial Public Class frmClmastModification
                 myssq3 = ""
                 myssq3 = myssq3 & " select Distinct c.rowid,c.cmt_ctrref,c.CMT_CTRCLI, ClmastCCP.CCP_COMPANY_NAME as kraname,ClmastCCP.ccp_nationality krapin"
                 myssq3 = myssq3 & "          from  payrollmaster.clmastb c ,payrollmaster.ClmastCCP ClmastCCP"
+                myssq3 = myssq3 & "         where c.CMT_CTRCLI = " & CurrentCommonClientNumber & ""
+                myssq3 = myssq3 & "           and ClmastCCP.CCP_CTRREF = c.CMT_CTRREF"
 
                 myssq3 = myssq3 & " union all"
 
@@ -49,6 +51,9 @@ Partial Public Class frmClmastModification
                 myssq3 = ""
                 myssq3 = myssq3 & " select Distinct c.rowid,c.cmt_ctrref,c.CMT_CTRCLI, ClmastCCP.CCP_COMPANY_NAME as kraname,ClmastCCP.ccp_nationality krapin"
                 myssq3 = myssq3 & "          from  payrollmaster.clmastb c ,payrollmaster.ClmastCCP ClmastCCP"
+                myssq3 = myssq3 & "         where c.CMT_CTRCLI = " & CurrentCommonClientNumber
+                myssq3 = myssq3 & " and c.CMt_trano=" & CurrentTransNumber
+                myssq3 = myssq3 & "           and ClmastCCP.CCP_CTRREF = c.CMT_CTRREF"
                 myssq3 = myssq3 & " union all"
 
                 myssq3 = myssq3 & " select Distinct c.rowid,c.cmt_ctrref,c.CMT_CTRCLI, ClmastCP.CP_COMPANY_NAME as kraname,ClmastCP.ccp_nationality krapin"
