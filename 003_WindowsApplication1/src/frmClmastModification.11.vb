@@ -233,7 +233,7 @@ Partial Public Class frmClmastModification
             ' Neither of these editors is created in this method. Both must be assigned before the
             ' call, or the resulting NullReferenceException ends the setup here.
             txtkraPassport.MaxLength = 16
-            txtkraDIN.MaxLength = 2
+            txtkraDIN.MaxLength = 8
             txtkraDIN.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
 
             ' The three address lines share the same 36-character upper-case rule, so change all
