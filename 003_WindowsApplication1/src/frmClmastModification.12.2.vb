@@ -270,9 +270,7 @@ Partial Public Class frmClmastModification
             If gLoginType.ToString.Trim = "Branch" And mCucat = "I" Then
                 sSql = ""
                 sSql &= " Select  tblldclnominee.cnameofnominee as cnomineename,"
-                ' Dates come back as DD/MM/YYYY text. They are turned back into Date by CType
-                ' below under the current culture, so a culture with month first would read 03/04
-                ' as March 4.
+                ' Dates come back as DD/MM/YYYY text and are read back day first below.
                 sSql &= " tblldclnominee.crelationship as cnmrelationship, tblldclnominee.cpannumber as cnmpannumber, to_char(tblldclnominee.ddateofbirth,'DD/MM/YYYY') as dnmdateofbirth, "
                 sSql &= " tblldclnominee.caddress1 as cnmaddress1, tblldclnominee.caddress2 as cnmaddress2, tblldclnominee.caddress3 as cnmaddress3, tblldclnominee.ccity as cnmcity, tblldclnominee.cstate as cnmstate, "
                 sSql &= " tblldclnominee.npincode as nnmpincode, tblldclnominee.ccountry as cnmcountry, tblldclnominee.ctelephone1 as cnmtelephone1 , tblldclnominee.cfaxnumber as cnmfaxnumber, tblldclnominee.cmobile as cnmmobile , tblldclnominee.nminorflag  as nminorflag , "
@@ -319,7 +317,7 @@ Partial Public Class frmClmastModification
                     If .Rows(0)("DNMDATEOFBIRTH").ToString.Trim = "" Then
                         lousrNomineeDetails.ddpNomDOB.Text = ""
                     Else
-                        lousrNomineeDetails.ddpNomDOB.DateTime = CType(IIf(IsDBNull(.Rows(0)("DNMDATEOFBIRTH")), "  /  /    ", .Rows(0)("DNMDATEOFBIRTH")), Date)
+                        lousrNomineeDetails.ddpNomDOB.DateTime = Date.ParseExact(.Rows(0)("DNMDATEOFBIRTH").ToString.Trim, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                     End If
                     lousrNomineeDetails.ctxtNomAdd1.Text = .Rows(0)("CNMADDRESS1").ToString.Trim
                     lousrNomineeDetails.ctxtNomAdd2.Text = .Rows(0)("CNMADDRESS2").ToString.Trim
@@ -348,7 +346,7 @@ Partial Public Class frmClmastModification
                     If .Rows(0)("DGURDATEOFBIRTH").ToString.Trim = "" Then
                         lousrNomineeDetails.ddpGuarDOB.Text = ""
                     Else
-                        lousrNomineeDetails.ddpGuarDOB.DateTime = CType(IIf(IsDBNull(.Rows(0)("DGURDATEOFBIRTH")), "  /  /    ", .Rows(0)("DGURDATEOFBIRTH")), Date)
+                        lousrNomineeDetails.ddpGuarDOB.DateTime = Date.ParseExact(.Rows(0)("DGURDATEOFBIRTH").ToString.Trim, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                     End If
                     lousrNomineeDetails.ctxtGuarAdd1.Text = .Rows(0)("CGURADDRESS1").ToString.Trim
                     lousrNomineeDetails.ctxtGuarAdd2.Text = .Rows(0)("CGURADDRESS2").ToString.Trim
