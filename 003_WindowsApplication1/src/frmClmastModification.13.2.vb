@@ -54,9 +54,9 @@ Partial Public Class frmClmastModification
                 lcsqlString = lcsqlString & " and tblclmast.ncommonclientnumber = TBLLDCLTRADESSETTINGS.ncommonclientnumber(+)"
                 lcsqlString = lcsqlString & " and tblclmast.ncommonclientnumber = TBLLDCLDETAILS.ncommonclientnumber(+)"
 
-                ' With no (+) on this filter, a row comes back only where tblccmkracldetails has
-                ' holder 1 for the client.
-                lcsqlString = lcsqlString & " and tblccmkracldetails.nholder = 1 "
+                ' Only the first holder's KRA row is joined; a client without one still returns
+                ' its row, with the KRA columns null.
+                lcsqlString = lcsqlString & " and tblccmkracldetails.nholder(+) = 1 "
                 lcsqlString = lcsqlString & " and tblclmast.ncommonclientnumber = " & CurrentCommonClientNumber & ""
                 ' The firm number is quoted by doubling any apostrophe. The coalesce lets an
                 ' outer-joined table with no row pass the firm filter.
@@ -134,7 +134,7 @@ Partial Public Class frmClmastModification
                         lousrOtherDetails.leAnnuaIncome.Text = .Rows(0)("CAICODE").ToString.Trim
                         ' FormatDateTime takes the date as text and converts it to a date before
                         ' formatting it in the short date pattern.
-                        lousrOtherDetails.ddpNetworthDate.Text = FormatDateTime(.Rows(0)("DNETWORTHDATE").ToString.Trim, DateFormat.ShortDate)
+                        lousrOtherDetails.ddpNetworthDate.Text = If(.Rows(0)("DNETWORTHDATE").ToString.Trim = "", "", FormatDateTime(.Rows(0)("DNETWORTHDATE").ToString.Trim, DateFormat.ShortDate))
                         lousrOtherDetails.ctxtNetworthAmount.Text = .Rows(0)("NNETWORTH").ToString.Trim
                     End If
 
