@@ -190,7 +190,7 @@ Partial Public Class frmClmastModification
                 strQuery += " left join table_com_minors m on (m.minor_num = a.depositerykyc )"
                 strQuery += " WHERE (CLIENTNUM= " & CurrentCommonClientNumber
                 ' Rows from other firms are included only when the depository or DP type is 'I'.
-                strQuery += " or CLIENTNUM in (SELECT CLIENTNUM FROM TABLE_BANKACCOUNTS_LITE WHERE BANKACCOUNTNUM = a.CLIENTNUM))"
+                strQuery += " or CLIENTNUM in (SELECT CLIENTNUM FROM TABLE_BANKACCOUNTS_LITE WHERE CLIENTNUM = " & CurrentCommonClientNumber & "))"
                 strQuery += " and (firmnum = '" & Replace(CurrentFirmNumber, "'", "''") & "'"
                 strQuery += " or (FIRMNUM <> '" & Replace(CurrentFirmNumber, "'", "''") & "'"
                 strQuery += " and (Depositerykyc ='I' or DpType ='I' )"
