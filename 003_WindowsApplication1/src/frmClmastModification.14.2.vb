@@ -39,9 +39,12 @@ Partial Public Class frmClmastModification
             lsSql = " select CUCCCLIENTCATEGORY  from tblldcldpbank WHERE ncommonclientnumber =  " & CurrentCommonClientNumber
 
             Dim ldt As DataTable = GetDataTable(lsSql)
-            ' Rows(0) throws when the client has no bank row; the Catch then handles it and no
-            ' panel is filled.
-            lCUCCCLIENTCATEGORY = ldt.Rows(0).Item(0).ToString.Trim
+            ' When the client has no bank row, the category is left empty.
+            If ldt.Rows.Count > 0 Then
+                lCUCCCLIENTCATEGORY = ldt.Rows(0).Item(0).ToString.Trim
+            Else
+                lCUCCCLIENTCATEGORY = ""
+            End If
 
             ' Option Compare Text makes both comparisons case-insensitive, so "branch" and "i"
             ' also take this path.
@@ -76,10 +79,9 @@ Partial Public Class frmClmastModification
                 lsSql = lsSql & " and tblclmast.ncommonclientnumber = tblldcldocuments.ncommonclientnumber(+)"
                 lsSql = lsSql & " and tblclmast.ncommonclientnumber = tblldcltradessettings.ncommonclientnumber(+)"
                 lsSql = lsSql & " and tblclmast.ncommonclientnumber = tblstockspecific.ncommonclientnumber(+)"
-                ' This condition has no (+), so only the first holder's KRA row is read; a
-                ' client without one returns no rows and the panels keep their current
-                ' contents.
-                lsSql = lsSql & " and tblccmkracldetails.nholder = 1 "
+                ' Only the first holder's KRA row is joined; a client without one still
+                ' returns its row, with the KRA columns null.
+                lsSql = lsSql & " and tblccmkracldetails.nholder(+) = 1 "
                 lsSql = lsSql & " and tblclmast.ncommonclientnumber =  " & CurrentCommonClientNumber
 
                 ' When there is no tblldcldetails row, coalesce substitutes the current firm,
@@ -244,9 +246,9 @@ Partial Public Class frmClmastModification
                         If .Rows(0).Item("DDATEOFBIRTH").ToString.Trim = "" Then
                             lousrClientDetails.ddateofbirth.Text = ""
                         Else
-                            ' The DD/MM/YYYY text produced by to_char is converted implicitly
-                            ' when it is assigned to DateTime.
-                            lousrClientDetails.ddateofbirth.DateTime = IIf(IsDBNull(.Rows(0).Item("DDATEOFBIRTH")), "  /  /    ", .Rows(0).Item("DDATEOFBIRTH"))
+                            ' The DD/MM/YYYY text produced by to_char is parsed with that exact
+                            ' format before it is assigned to DateTime.
+                            lousrClientDetails.ddateofbirth.DateTime = IIf(IsDBNull(.Rows(0).Item("DDATEOFBIRTH")), "  /  /    ", Date.ParseExact(.Rows(0).Item("DDATEOFBIRTH").ToString.Trim, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture))
                         End If
 
                         lousrClientDetails.leMaritalStatus.EditValue = .Rows(0).Item("CMARITALSTATUSCODE").ToString.Trim
