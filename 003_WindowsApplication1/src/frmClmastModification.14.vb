@@ -86,7 +86,7 @@ Partial Public Class frmClmastModification
                 If .Rows.Count > 0 Then
 
                     If gLoginName.ToString.Trim = gCCMCommonText_63 Then
-                        If Not lousrproxyDetails.ctxtproxyname.Text.ToString.Trim = "" Then
+                        If Not .Rows(0).Item(gCCMCommonText_7).ToString.Trim = "" Then
                             proxyExist = True
                         Else
                             ' A proxy row with an empty name turns check entry on in the same way
