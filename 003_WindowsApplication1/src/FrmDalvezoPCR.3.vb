@@ -254,7 +254,7 @@ Partial Public Class FrmDalvezoPCR
 
                                     Case Else
 
-                                        If tabCtrl.TabPages.Count = 0 Then
+                                        If imgSliderCreati.Parent Is Nothing Then
 
                                             Dim tpImageSliderCreati As XtraTabPage = tabCtrl.TabPages.Add
                                             tpImageSliderCreati.Text = "IMMAGINI"
@@ -267,7 +267,7 @@ Partial Public Class FrmDalvezoPCR
 
                                         Using fwIMMAGINI As New FileStream(fiImmaginiCreati.FullName, FileMode.Open)
                                             Try
-                                                imgSliderCreati.Images.Add(Image.FromStream(fwIMMAGINI))
+                                                imgSliderCreati.Images.Add(New Bitmap(Image.FromStream(fwIMMAGINI)))
                                                 fwIMMAGINI.Close()
 
                                             Catch ex1 As Exception
@@ -367,7 +367,7 @@ Partial Public Class FrmDalvezoPCR
 
                                     Case Else
 
-                                        If tabCtrl1.TabPages.Count = 0 Then
+                                        If imgSliderDocument.Parent Is Nothing Then
 
                                             Dim tpImageSlider As XtraTabPage = tabCtrl1.TabPages.Add
                                             tpImageSlider.Text = "IMMAGINI"
@@ -380,7 +380,7 @@ Partial Public Class FrmDalvezoPCR
 
                                         Using fwIMMAGINI As New FileStream(fiImmagini.FullName, FileMode.Open)
 
-                                            Dim idx As Integer = imgSliderDocument.Images.Add(Image.FromStream(fwIMMAGINI))
+                                            Dim idx As Integer = imgSliderDocument.Images.Add(New Bitmap(Image.FromStream(fwIMMAGINI)))
 
                                             fwIMMAGINI.Close()
 

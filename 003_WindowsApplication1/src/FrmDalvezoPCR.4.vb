@@ -172,7 +172,10 @@ Partial Public Class FrmDalvezoPCR
                                         ' The Using closes the stream before the delete below,
                                         ' because an open FileStream would make File.Delete fail.
                                         Using pdfstream As New FileStream(item.FullName, FileMode.Open)
-                                            pdfViewer.LoadDocument(pdfstream)
+                                            Dim pdfMem As New MemoryStream()
+                                            pdfstream.CopyTo(pdfMem)
+                                            pdfMem.Position = 0
+                                            pdfViewer.LoadDocument(pdfMem)
                                         End Using
                                         Dim tab = Tab_pdf_control_image.TabPages.Add
                                         tab.Text = item.Name
@@ -181,13 +184,13 @@ Partial Public Class FrmDalvezoPCR
                                         ' keep a path in the table.
                                         If IO.File.Exists(item.FullName) Then IO.File.Delete(item.FullName)
                                     Case Else
-                                        If (Tab_pdf_control_image.TabPages.Count = 0) Then
+                                        If (imsliderpdf.Parent Is Nothing) Then
                                             Dim tab = Tab_pdf_control_image.TabPages.Add()
                                             tab.Text = LTxT(CttString._TXT_PREVIEW)
                                             If Not tab.Controls.Contains(imsliderpdf) Then tab.Controls.Add(imsliderpdf)
                                         End If
                                         Using Img = New FileStream(item.FullName, FileMode.Open)
-                                            Dim indx As Integer = imsliderpdf.Images.Add(Bitmap.FromStream(Img))
+                                            Dim indx As Integer = imsliderpdf.Images.Add(New Bitmap(Bitmap.FromStream(Img)))
                                             Img.Close()
                                         End Using
                                         dtDocInDate.Rows(_SelectIndex).Item(LTxT(CttString._TXT_EMPTY)) = LTxT(CttString._TXT_EMPTY)
@@ -249,7 +252,10 @@ Partial Public Class FrmDalvezoPCR
                                         ' PDF.
                                         Dim pdfViewer As New DevExpress.XtraPdfViewer.PdfViewer With {.Dock = DockStyle.Fill}
                                         Using pdfstream As New FileStream(pdf.FullName, FileMode.Open)
-                                            pdfViewer.LoadDocument(pdfstream)
+                                            Dim pdfMem As New MemoryStream()
+                                            pdfstream.CopyTo(pdfMem)
+                                            pdfMem.Position = 0
+                                            pdfViewer.LoadDocument(pdfMem)
                                         End Using
                                         ' objDocRowInfo has no declared type, so these calls are
                                         ' late-bound. It ends up holding only the last PDF tab.
@@ -258,13 +264,13 @@ Partial Public Class FrmDalvezoPCR
                                         objDocRowInfo.Controls.Add(pdfViewer)
                                         If IO.File.Exists(pdf.FullName) Then IO.File.Delete(pdf.FullName)
                                     Case Else
-                                        If (Tab_dossier_control_image.TabPages.Count = 0) Then
+                                        If (imsliderstatic.Parent Is Nothing) Then
                                             Dim tab = Tab_dossier_control_image.TabPages.Add()
                                             tab.Text = LTxT(CttString._TXT_PREVIEW)
                                             If Not tab.Controls.Contains(imsliderstatic) Then tab.Controls.Add(imsliderstatic)
                                         End If
                                         Using Img = New FileStream(pdf.FullName, FileMode.Open)
-                                            imsliderstatic.Images.Add(Bitmap.FromStream(Img))
+                                            imsliderstatic.Images.Add(New Bitmap(Bitmap.FromStream(Img)))
                                             Img.Close()
                                         End Using
                                         ' While the index is still 0, this moves _SelectIndex past

@@ -131,7 +131,7 @@ Partial Public Class frmClmastModification
                             '-------------Merging all the directory for scanned doucment image
                             subdirectories = dirinfo.GetDirectories()
                             DirList = (From x As DirectoryInfo In subdirectories Where x.ToString.Contains("Form") Select x).ToList()
-                            dirCount = subdirectories.Count()
+                            dirCount = Math.Min(DirList.Count(), 1)
                             '-----------------checking subdirectory is there to fetch file
                             For Ctr3 = 0 To dirCount - 1
                                 FullPath1 = dirinfo.FullName + "\" + DirList.Item(0).ToString
@@ -161,14 +161,17 @@ Partial Public Class frmClmastModification
                             Next filcntr
                             Imageslider1 = New ImageSlider()
                             Imageslider1.Dock = System.Windows.Forms.DockStyle.Fill
-                            RowIndx = 0
+                            RowIndx = dtImagePath.Rows.Count - fiListCount
                             For Each fi1 In fiList
                                 Select Case fi1.Extension
                                     Case Is = ".pdf"
                                         pdfViewer = New PdfViewer()
                                         pdfViewer.Dock = System.Windows.Forms.DockStyle.Fill
                                         Using fs As New FileStream(fi1.FullName, FileMode.Open)
-                                            pdfViewer.LoadDocument(fs)
+                                            Dim pdfMem As New MemoryStream()
+                                            fs.CopyTo(pdfMem)
+                                            pdfMem.Position = 0
+                                            pdfViewer.LoadDocument(pdfMem)
                                         End Using
                                         tab = tabCtrlFormIssues.TabPages.Add()
                                         tab.Text = fi1.Name
@@ -177,9 +180,9 @@ Partial Public Class frmClmastModification
                                             System.IO.File.Delete(fi1.FullName)
                                         End If
                                     Case ".tif", ".tiff"
-                                        ' The shared Images tab is created only while the inner
-                                        ' tab control has no pages yet.
-                                        If tabCtrlFormIssues.TabPages.Count = 0 Then
+                                        ' The shared Images tab is created only while the slider
+                                        ' has not been placed on a tab yet.
+                                        If Imageslider1.Parent Is Nothing Then
                                             tabimg = tabCtrlFormIssues.TabPages.Add()
                                             tabimg.Text = "Images"
                                             If Not (tabimg.Controls.Contains(Imageslider1)) Then
@@ -195,14 +198,14 @@ Partial Public Class frmClmastModification
                                         For I = 0 To pageCount - 1
                                             Using mem As New MemoryStream()
                                                 img.SelectActiveFrame(dim1, I)
-                                                ' Pages are named Tiff + file index + page index.
-                                                ' For example, the file at index 1 with three pages
+                                                ' Pages are named Tiff + row index + page index.
+                                                ' For example, the file at row 1 with three pages
                                                 ' gives Tiff10.jpg, Tiff11.jpg and Tiff12.jpg.
                                                 img.Save(fi1.DirectoryName + "\Tiff" + RowIndx.ToString.Trim + I.ToString.Trim + ".jpg", ImageFormat.Jpeg)
                                                 ' A separate JPEG copy goes to the slider because
                                                 ' SelectActiveFrame changes img on the next pass.
                                                 img.Save(mem, ImageFormat.Jpeg)
-                                                Imageslider1.Images.Add(Image.FromStream(mem))
+                                                Imageslider1.Images.Add(New Bitmap(Image.FromStream(mem)))
 
                                                 ' The first page of a TIFF fills the row already
                                                 ' added for that file. Each later page appends a
@@ -216,15 +219,15 @@ Partial Public Class frmClmastModification
                                                 multiTiffFrameExists = True
                                             End Using
                                             ' ScanColumnsId counts every image page placed after
-                                            ' the very first one, across TIFF and other files, and
-                                            ' the non-TIFF branch uses it as the row to fill.
+                                            ' the very first one, across TIFF and other files.
                                             If blnFirstTab = True Then
                                                 ScanColumnsId = ScanColumnsId + 1
                                             End If
                                             blnFirstTab = True
                                         Next
+                                        img.Dispose()
                                     Case Else
-                                        If tabCtrlFormIssues.TabPages.Count = 0 Then
+                                        If Imageslider1.Parent Is Nothing Then
                                             tabimg1 = tabCtrlFormIssues.TabPages.Add()
                                             tabimg1.Text = "Images"
                                             If Not (tabimg1.Controls.Contains(Imageslider1)) Then
@@ -235,7 +238,7 @@ Partial Public Class frmClmastModification
                                         ' its path is still recorded below.
                                         Using fss As New FileStream(fi1.FullName, FileMode.Open)
                                             Try
-                                                Imageslider1.Images.Add(Image.FromStream(fss))
+                                                Imageslider1.Images.Add(New Bitmap(Image.FromStream(fss)))
                                                 fss.Close()
                                             Catch ee
                                             End Try
@@ -243,8 +246,8 @@ Partial Public Class frmClmastModification
                                         If blnFirstTab = True Then
                                             ScanColumnsId = ScanColumnsId + 1
                                         End If
-                                        dtImagePath.Rows(ScanColumnsId)("Form") = "Form"
-                                        dtImagePath.Rows(ScanColumnsId)("ImagepathForm") = fi1.FullName.ToString
+                                        dtImagePath.Rows(RowIndx)("Form") = "Form"
+                                        dtImagePath.Rows(RowIndx)("ImagepathForm") = fi1.FullName.ToString
                                         blnFirstTab = True
                                 End Select
                                 RowIndx = RowIndx + 1
