@@ -129,7 +129,7 @@ Partial Public Class frmClmastModification
         Dim QueryString1 As String = ""
         strBuilding_Name = ""
         QueryString1 = QueryString1 & "Select "
-        QueryString1 = QueryString1 & " Distinct BuildingName from vw_PincodePlot_Details where  PinCode=(select cl_Regn_Add_Pin_Code from clmast where cl_clnt_num= " & CurrentCommonClientNumber
+        QueryString1 = QueryString1 & " Distinct BuildingName from vw_PincodePlot_Details where  PinCode=(select cl_Regn_Add_Pin_Code from clmast where cl_clnt_num= " & CurrentCommonClientNumber & ")"
         If GlobalModule.EncryptionFlag = "Y" Then
             GlobalModule.QueryToken = NewQueryToken()
             QueryString1 = QueryString1 & "QUERY_TOKEN_SEPARATOR" & GlobalModule.QueryToken
