@@ -42,13 +42,13 @@ Partial Public Class frmClmastModification
                 WaitForm.Instance("Loading...", Me) = True
                 ' Under Option Compare Text this match ignores case, so "y" also selects SMTP.
                 If gcEmailbysmtp = "Y" Then
-                    Dim emailclientusingsmtp As SmtpClient = New SmtpClient()
+                    Using emailclientusingsmtp As SmtpClient = New SmtpClient()
                     emailclientusingsmtp.Credentials = New System.Net.NetworkCredential(gcemailuserid, gcemailpass)
                     emailclientusingsmtp.Host = gcEmailHost
                     emailclientusingsmtp.Port = gnEmailPort
                     emailclientusingsmtp.EnableSsl = False
 
-                    Dim branchmailmessage As New MailMessage()
+                    Using branchmailmessage As New MailMessage()
                     branchmailmessage.From = New MailAddress(gcemailuserid)
                     ' Blank addresses are skipped because MailAddress rejects an empty string.
                     If reciveaddress.Trim <> "" Then
@@ -60,6 +60,8 @@ Partial Public Class frmClmastModification
                     branchmailmessage.Subject = "Client Status : Modification Reject "
                     branchmailmessage.Body = mailaddress
                     emailclientusingsmtp.Send(branchmailmessage)
+                    End Using
+                    End Using
                 Else
 
                     Dim OutApp As Outlook.Application
@@ -83,9 +85,11 @@ Partial Public Class frmClmastModification
                     oItem.Send()
                 End If
                 ' This is reached only if the chosen send path threw nothing.
+                WaitForm.Instance("Loading...", Me) = False
                 XtraMessageBox.Show("Email Sent Successfully to Branch / KYC Entry User", "ZENSATRO -" & Me.Text)
             End If
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Me) = False
             CatchOperations(ex, Me)
         End Try
     End Sub
