@@ -27,9 +27,9 @@ Partial Public Class frmClmastModification
 
             With Me.lousrBankDetails.grvwldbankdetails
                 For lnI As Integer = 0 To .RowCount - 1
-                    ' Only a cell that is exactly one space is skipped. An empty or longer blank
-                    ' bank name is still written.
-                    If .GetRowCellValue(lnI, "CBANKNAME").ToString <> " " Then
+                    ' The bank name is trimmed before the test, so rows whose name is empty or
+                    ' only spaces are left out.
+                    If .GetRowCellValue(lnI, "CBANKNAME").ToString.Trim <> "" Then
                         ' Only code and account number are trimmed here. The remaining cells go
                         ' out as the grid holds them.
                         lsbBankDetailsWithSeparator.Append(.GetRowCellValue(lnI, "CBANKCODE").ToString.Trim & FileSeparator)
