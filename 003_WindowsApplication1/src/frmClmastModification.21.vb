@@ -22,6 +22,7 @@ Partial Public Class frmClmastModification
         Dim counttab As Integer = 0
         Dim counttabImg As Integer = 0
         Dim JsonIsset As Boolean = False
+        Dim previousDetails As DataTable = CLM_DetailsDataTable
         CLM_DetailsDataTable = Nothing
         Dim i As Integer = 0
         ' Clearing first keeps repeated calls from stacking tab pages.
@@ -38,12 +39,12 @@ Partial Public Class frmClmastModification
         Dim col_10 As DataColumn = CLM_DetailsDataTable.Columns.Add("CUSTOM_JSON")
 
         ''Clear folder
-        If CLM_DetailsDataTable.Rows.Count > 0 Then
+        If previousDetails IsNot Nothing AndAlso previousDetails.Rows.Count > 0 Then
             Dim ImgIMG_PATH As String = ""
             Dim ImgJSON_PATH As String = ""
-            For RowZ As Integer = 0 To CLM_DetailsDataTable.Rows.Count - 1
-                ImgIMG_PATH = CLM_DetailsDataTable.Rows(RowZ)(DocImageTable.DOC_IMG_PATH).ToString
-                ImgJSON_PATH = CLM_DetailsDataTable.Rows(RowZ)(DocImageTable.DOC_JSON_PATH).ToString
+            For RowZ As Integer = 0 To previousDetails.Rows.Count - 1
+                ImgIMG_PATH = previousDetails.Rows(RowZ)(DocImageTable.DOC_IMG_PATH).ToString
+                ImgJSON_PATH = previousDetails.Rows(RowZ)(DocImageTable.DOC_JSON_PATH).ToString
                 If File.Exists(ImgIMG_PATH) Then
                     File.Delete(ImgIMG_PATH)
                 End If
@@ -77,19 +78,19 @@ Partial Public Class frmClmastModification
 
                     TabDOCImage.Controls.Add(tabCtrl_DOCImage)
 
-                    ' With a base directory of C:\App\ and request R1, this gives
-                    ' C:\App\CertByEmp\CertOFCOV\R1. The archive is written to that file and
+                    ' With a base directory of C:\App\, the first row and request R1, this gives
+                    ' C:\App\CertByEmp\CertOFCOV\0\R1. The archive is written to that file and
                     ' unpacked into its parent folder. CurrentPCRRequestNo must be set, since
                     ' calling ToString on Nothing throws.
-                    Dim path = String.Format("{0}{1}\{2}\{3}", AppDomain.CurrentDomain.BaseDirectory, TabDoc.Text, "CertOFCOV", CurrentPCRRequestNo.ToString)
+                    Dim path = String.Format("{0}{1}\{2}\{3}\{4}", AppDomain.CurrentDomain.BaseDirectory, TabDoc.Text, "CertOFCOV", rowIndex, CurrentPCRRequestNo.ToString)
                     Dim destRar As New FileInfo(path) ''Path of created Archive to save
                     Dim desti As New DirectoryInfo(destRar.Directory.FullName)
 
                     Try
                         If Not IsDBNull(row(DocImageTable.FILE_DATA)) Then
 
-                            ' The folder depends only on the request number, so every row reuses
-                            ' it, and each row's extraction replaces the one before.
+                            ' The folder depends on the row and the request number, so each row
+                            ' clears only what an earlier load extracted for that row.
                             If desti.Exists Then  ''Clean before upload 
                                 desti.Delete(True)
                             End If
@@ -119,7 +120,7 @@ Partial Public Class frmClmastModification
                             ' there. When the archive holds no folder, desti stays the extraction
                             ' folder.
                             For inDir As Integer = 0 To countDirictoris - 1
-                                Dim path2 = desti.FullName & "\" & listDir(0).ToString
+                                Dim path2 = destRar.Directory.FullName & "\" & listDir(0).ToString
                                 Dim di2 As New System.IO.DirectoryInfo(path2)
                                 desti = di2
                             Next
@@ -150,7 +151,7 @@ Partial Public Class frmClmastModification
 
                             Dim xImg As New ImageSlider
                             xImg.Dock = DockStyle.Fill
-                            Dim cuntf As Integer = 0
+                            Dim cuntf As Integer = CLM_DetailsDataTable.Rows.Count - countfile
                             ' cuntf follows listfile order, so it pairs each file with the detail
                             ' row added for it above.
                             For Each fil As FileInfo In listfile
@@ -194,11 +195,13 @@ Partial Public Class frmClmastModification
                                             Using ms As New MemoryStream
                                                 img.SelectActiveFrame(frameDimensions, x)
                                                 ' The frame file name joins cuntf and x; for
-                                                ' example, file 2, frame 0 is saved as 20.jpg next
+                                                ' example, detail row 2, frame 0 is saved as 20.jpg next
                                                 ' to the source.
                                                 img.Save(fil.DirectoryName & "\" & cuntf.ToString().Trim() & x.ToString().Trim() & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
                                                 img.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-                                                xImg.Images.Add(Image.FromStream(ms))
+                                                Using frameImg As Image = Image.FromStream(ms)
+                                                    xImg.Images.Add(New Bitmap(frameImg))
+                                                End Using
 
                                                 ' The first frame fills the file's own row. Each
                                                 ' later frame appends a copy of that row with its
@@ -234,6 +237,7 @@ Partial Public Class frmClmastModification
                                             JsonIsset = True
 
                                         Next
+                                        img.Dispose()
 
                                     Case Else
                                         If tabCtrl_DOCImage.TabPages.Count = 0 Then
@@ -249,7 +253,9 @@ Partial Public Class frmClmastModification
                                         ' row still gets its path below.
                                         Using ms As New FileStream(fil.FullName, FileMode.Open)
                                             Try
-                                                xImg.Images.Add(Image.FromStream(ms))
+                                                Using srcImg As Image = Image.FromStream(ms)
+                                                    xImg.Images.Add(New Bitmap(srcImg))
+                                                End Using
                                                 ms.Close()
                                             Catch ex As Exception
                                             End Try
