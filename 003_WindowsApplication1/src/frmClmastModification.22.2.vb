@@ -29,7 +29,7 @@ Partial Public Class frmClmastModification
                     ' False result.
                     str.Append(IIf(lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "NHOLDER").ToString.Trim = "", "", lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "NHOLDER").ToString.Trim) + ",")
                     str.Append(IIf(lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "NTRANSACTION").ToString.Trim = "", "", lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "NTRANSACTION").ToString.Trim) + ",")
-                    str.Append(IIf(lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "CUPDATECODE").ToString.Trim = "", "", lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "CUPDATECODE")) + ",")
+                    str.Append(IIf(lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "CUPDATECODE").ToString.Trim = "", "", lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "CUPDATECODE").ToString.Trim) + ",")
                     str.Append(IIf(lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "CDINUID").ToString.Trim = "", "", lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "CDINUID").ToString.Trim) + ",")
                     str.Append(IIf(lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "CADDITIONALPAN").ToString.Trim = "", "", lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "CADDITIONALPAN").ToString.Trim) + ",")
                     str.Append(IIf(lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "CADDITIONALNAME").ToString.Trim = "", "", lousrOtherDetails2.grvwkradirector.GetRowCellValue(i, "CADDITIONALNAME").ToString.Trim) + ",")
@@ -142,8 +142,8 @@ Partial Public Class frmClmastModification
                     If .GetRowCellValue(i, "CDESCRIPTION").ToString.Trim <> "" Then
                         ' Option Compare Text makes these description matches case-insensitive, so
                         ' "stamp duty" maps to 4 just as "Stamp Duty" does. A non-blank
-                        ' description outside these four gets no code column, so that row has one
-                        ' field fewer than the others.
+                        ' description outside these four gets an empty code column, so that row
+                        ' keeps the same field count as the others.
                         If .GetRowCellValue(i, "CDESCRIPTION").ToString.Trim = "Margin Cheque Details" Then
                             str.Append(CStr("2" & FileSeparator))
                         ElseIf .GetRowCellValue(i, "CDESCRIPTION").ToString.Trim = "Stamp Duty" Then
@@ -152,6 +152,8 @@ Partial Public Class frmClmastModification
                             str.Append(CStr("5" & FileSeparator))
                         ElseIf .GetRowCellValue(i, "CDESCRIPTION").ToString.Trim = "Margin Trading" Then
                             str.Append(CStr("6" & FileSeparator))
+                        Else
+                            str.Append(CStr(FileSeparator))
                         End If
                         str.Append(CStr(.GetRowCellValue(i, "CDESCRIPTION").ToString.Trim & FileSeparator))
                         str.Append(CStr(.GetRowCellValue(i, "CBANKCODE").ToString.Trim & FileSeparator))
@@ -250,7 +252,7 @@ Partial Public Class frmClmastModification
     ''' </summary>
     Private Function ShowSaveFileDialog(ByVal title As String) As String
         Dim sfd As New SaveFileDialog()
-        sfd.Filter = "*.csv|"
+        sfd.Filter = "CSV files (*.csv)|*.csv"
         sfd.FileName = title & ".csv"
         If sfd.ShowDialog() = DialogResult.OK Then
             Return sfd.FileName
