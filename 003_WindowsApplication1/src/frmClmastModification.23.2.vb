@@ -77,11 +77,9 @@ Partial Public Class frmClmastModification
             lcres = LD_DataTable(costr, gcUserId, gcUserPass, gcDataString(0), lcerror)
             If lcres.Rows.Count > 0 Then
                 For lnctr = 0 To lcres.Rows.Count - 1
-                    Dim lnStep As Integer = lnctr + 1
-                    ' A row is used only when its NLABELNUMBER equals its 1-based position in the
-                    ' result, so rows must come back as 1, 2, 3... with no gaps. With numbers 1,
-                    ' 2, 4 the third row is compared with 3 and skipped, and label 4 keeps its
-                    ' default caption.
+                    Dim lnStep As Integer = Val(lcres.Rows(lnctr)("NLABELNUMBER").ToString())
+                    ' Each row is placed by its own NLABELNUMBER, so row order and gaps in the
+                    ' numbers do not matter. Labels with no row keep their default caption.
                     If lcres.Rows(lnctr)("NLABELNUMBER").ToString() = lnStep Then
                         lcfield = lcres.Rows(lnctr)("CLABELIDENTIFIER").ToString()
                         lcproperty = "ctxtldlabelidentifier" & lnStep & ".Properties.DisplayFormat.FormatType"
@@ -185,6 +183,7 @@ Partial Public Class frmClmastModification
             ' unchecked is not kept.
             lousraddressDetails = New usrAddressDetails
             lousraddressDetails.Dock = DockStyle.Fill
+            DisposePageControls(tabpageAddressdetails)
             tabpageAddressdetails.Controls.Clear()
             tabpageAddressdetails.Controls.Add(lousraddressDetails)
             ' Address, contact and client details all share this fill routine. It runs after the
@@ -205,6 +204,7 @@ Partial Public Class frmClmastModification
             tbpageContactdetails.PageVisible = True
             loUsrcontactDetails = New usrContactDetails
             loUsrcontactDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageContactdetails)
             tbpageContactdetails.Controls.Clear()
             tbpageContactdetails.Controls.Add(loUsrcontactDetails)
             ShowAddressContactdetails()
@@ -222,6 +222,7 @@ Partial Public Class frmClmastModification
             tabpageClientdetails.PageVisible = True
             lousrClientDetails = New usrClientDetails
             lousrClientDetails.Dock = DockStyle.Fill
+            DisposePageControls(tabpageClientdetails)
             tabpageClientdetails.Controls.Clear()
             tabpageClientdetails.Controls.Add(lousrClientDetails)
             ShowAddressContactdetails()
@@ -239,6 +240,7 @@ Partial Public Class frmClmastModification
             tbpageDpdetails.PageVisible = True
             lousrDpDetails = New usrDpDetails
             lousrDpDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageDpdetails)
             tbpageDpdetails.Controls.Clear()
             tbpageDpdetails.Controls.Add(lousrDpDetails)
             showdpdetails()
@@ -256,6 +258,7 @@ Partial Public Class frmClmastModification
             tbpageBankdetails.PageVisible = True
             lousrBankDetails = New usrBankDetails
             lousrBankDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageBankdetails)
             tbpageBankdetails.Controls.Clear()
             tbpageBankdetails.Controls.Add(lousrBankDetails)
             showbankdetails()
@@ -273,6 +276,7 @@ Partial Public Class frmClmastModification
             tbpageNomineedetails.PageVisible = True
             lousrNomineeDetails = New usrNomineeDetails
             lousrNomineeDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageNomineedetails)
             tbpageNomineedetails.Controls.Clear()
             tbpageNomineedetails.Controls.Add(lousrNomineeDetails)
             showNomineedetails()
@@ -290,6 +294,7 @@ Partial Public Class frmClmastModification
             tbpageOtherdetails.PageVisible = True
             lousrOtherDetails = New usrOtherDetails
             lousrOtherDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageOtherdetails)
             tbpageOtherdetails.Controls.Clear()
             tbpageOtherdetails.Controls.Add(lousrOtherDetails)
             showOtherdetails()
@@ -307,6 +312,7 @@ Partial Public Class frmClmastModification
             tbpageProxydetails.PageVisible = True
             lousrproxyDetails = New usrProxyDetails
             lousrproxyDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageProxydetails)
             tbpageProxydetails.Controls.Clear()
             tbpageProxydetails.Controls.Add(lousrproxyDetails)
             showproxydetails()
