@@ -61,13 +61,13 @@ Partial Public Class frmClmastModification
                 WaitForm.Instance("Sending Email...", Me) = True
                 ' Any EmailType other than SMTP falls through to Outlook.
                 If ApplicationControlEntity.EmailType = "SMTP" Then
-                    Dim client As New SmtpClient
+                    Using client As New SmtpClient
                     client.Credentials = New System.Net.NetworkCredential(ApplicationControlEntity.EmailFrom, ApplicationControlEntity.EmailPassword)
                     client.Host = ApplicationControlEntity.EmailServerName
                     client.Port = ApplicationControlEntity.EmailPort
                     client.EnableSsl = ApplicationControlEntity.EmailSSL
 
-                    Dim mail As New MailMessage()
+                    Using mail As New MailMessage()
                     mail.From = New System.Net.Mail.MailAddress(ApplicationControlEntity.EmailFrom)
 
                     'Add Recepient De Least
@@ -83,6 +83,8 @@ Partial Public Class frmClmastModification
                     mail.Subject = "BRIMELIN Cloud Computation- Sending Message from Modification Screen"
                     mail.Body = StrFullMessage
                     client.Send(mail)
+                    End Using
+                    End Using
                 Else
                     Dim outlookApp As Microsoft.Office.Interop.Outlook.Application
                     outlookApp = New Microsoft.Office.Interop.Outlook.Application()
@@ -108,9 +110,11 @@ Partial Public Class frmClmastModification
                 End If
 
                 ' This is reached only when Send returned without throwing.
+                WaitForm.Instance("Sending Email...", Me) = False
                 Dim ResFundss As DialogResult = XtraMessageBox.Show("Email Sending is Successfuly!", "Confirmation" & Text)
             End If
         Catch ex As Exception
+            WaitForm.Instance("Sending Email...", Me) = False
             ' Failures in the lookup, the SMTP send or Outlook all end here, and no success
             ' message is shown.
             ErrorHandler(ex, Me)
