@@ -29,7 +29,9 @@ Partial Public Class frmClmastModification
             mcfilename = OpenFileDialog1.SafeFileName
             lopicedit.Dock = DockStyle.Fill
             ' Image.FromFile keeps the source file open for as long as lopicedit holds the image.
+            Dim loOldImage As System.Drawing.Image = lopicedit.Image
             lopicedit.Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
+            If loOldImage IsNot Nothing Then loOldImage.Dispose()
             loPcLoadDoc.Controls.Add(lopicedit)
         End If
 
@@ -97,6 +99,8 @@ Partial Public Class frmClmastModification
                 If XtraMessageBox.Show("File already exist, Overwrite ? ", "ZENSATRO - " + Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' The existing target is deleted only on a Yes answer.
                     Kill(pcTargetFile)
+                Else
+                    Exit Sub
                 End If
             End If
             File.Copy(mcSourceFile, mcTargetFile, True)
@@ -136,10 +140,11 @@ Partial Public Class frmClmastModification
                 chkSegmentdetails.Checked = False
             Else
                 tbpagesegmentdetails.PageVisible = True
-                lousrsegmentdetails.Dock = DockStyle.Fill
                 ' Each tick builds a fresh control and clears the page first. The page only ever
                 ' holds one instance, and the previous one is dropped together with its contents.
                 lousrsegmentdetails = New usrSegmentDetails()
+                lousrsegmentdetails.Dock = DockStyle.Fill
+                DisposePageControls(tbpagesegmentdetails)
                 tbpagesegmentdetails.Controls.Clear()
                 tbpagesegmentdetails.Controls.Add(lousrsegmentdetails)
                 showsegmentdetails()
@@ -201,10 +206,11 @@ Partial Public Class frmClmastModification
                 chkMarginTrading.Checked = False
             Else
                 tbpageOtherdetails.PageVisible = True
-                lousrOtherDetails.Dock = DockStyle.Fill
                 ' A new instance starts from its own default group states. The lines below
                 ' therefore re-apply the state of every ticked section box, not only this one.
                 lousrOtherDetails = New usrOtherDetails()
+                lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(tbpageOtherdetails)
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -241,8 +247,9 @@ Partial Public Class frmClmastModification
                 chkSebiretain.Checked = False
             Else
                 tbpageOtherdetails.PageVisible = True
-                lousrOtherDetails.Dock = DockStyle.Fill
                 lousrOtherDetails = New usrOtherDetails()
+                lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(tbpageOtherdetails)
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -278,8 +285,9 @@ Partial Public Class frmClmastModification
                 chkpromotional.Checked = False
             Else
                 tbpageOtherdetails.PageVisible = True
-                lousrOtherDetails.Dock = DockStyle.Fill
                 lousrOtherDetails = New usrOtherDetails()
+                lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(tbpageOtherdetails)
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -315,8 +323,9 @@ Partial Public Class frmClmastModification
                 chkAnnualIncome.Checked = False
             Else
                 tbpageOtherdetails.PageVisible = True
-                lousrOtherDetails.Dock = DockStyle.Fill
                 lousrOtherDetails = New usrOtherDetails()
+                lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(tbpageOtherdetails)
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -353,8 +362,9 @@ Partial Public Class frmClmastModification
             Else
 
                 tbpageOtherdetails.PageVisible = True
-                lousrOtherDetails.Dock = DockStyle.Fill
                 lousrOtherDetails = New usrOtherDetails()
+                lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(tbpageOtherdetails)
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -382,6 +392,12 @@ Partial Public Class frmClmastModification
 
         End If
 
+    End Sub
+
+    Private Sub DisposePageControls(loPage As Control)
+        For i As Integer = loPage.Controls.Count - 1 To 0 Step -1
+            loPage.Controls(i).Dispose()
+        Next
     End Sub
 
 End Class
