@@ -437,7 +437,7 @@ Partial Public Class frmClmastModification
             messageStr.Append(lousrOtherDetails2.ctxtldinternettradingclient.Text.Trim & ce426dfddd3091ea09037ba18d6521a9e)
             messageStr.Append(lousrOtherDetails2.lelduccclientcategory.Text.Trim & ce426dfddd3091ea09037ba18d6521a9e)
             ' When no provider is selected, the field is empty.
-            If lousrOtherDetails2.leldinternetsoftwareprovider.EditValue = Nothing Then
+            If lousrOtherDetails2.leldinternetsoftwareprovider.EditValue Is Nothing OrElse (TypeOf lousrOtherDetails2.leldinternetsoftwareprovider.EditValue Is String AndAlso CStr(lousrOtherDetails2.leldinternetsoftwareprovider.EditValue) = "") Then
                 messageStr.Append(ce426dfddd3091ea09037ba18d6521a9e & "")
             Else
                 ' Otherwise a property is read late-bound from the selected item by name through
