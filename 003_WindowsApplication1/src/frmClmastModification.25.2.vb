@@ -24,11 +24,12 @@ Partial Public Class frmClmastModification
                 Exit Sub
             Else
                 tbpageOtherdetails.PageVisible = True
-                Me.lousrOtherDetails.Dock = DockStyle.Fill
                 ' Each tick replaces the tab's control with a fresh instance, so anything typed
                 ' into the previous one is discarded. Every group is disabled on the new control
                 ' until the checks below re-enable it.
                 Me.lousrOtherDetails = New usrOtherDetails
+                Me.lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(Me.tbpageOtherdetails)
                 Me.tbpageOtherdetails.Controls.Clear()
                 Me.tbpageOtherdetails.Controls.Add(Me.lousrOtherDetails)
                 ' This runs after the new control is on the tab, so it acts on the fresh instance.
@@ -95,10 +96,11 @@ Partial Public Class frmClmastModification
                 Exit Sub
             Else
                 tbpageOtherdetails.PageVisible = True
-                Me.lousrOtherDetails.Dock = DockStyle.Fill
                 ' A new control replaces the old one, so the checks that follow re-enable every
                 ' group that is still ticked.
                 Me.lousrOtherDetails = New usrOtherDetails
+                Me.lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(Me.tbpageOtherdetails)
                 Me.tbpageOtherdetails.Controls.Clear()
                 Me.tbpageOtherdetails.Controls.Add(Me.lousrOtherDetails)
                 showOtherdetails()
@@ -156,10 +158,11 @@ Partial Public Class frmClmastModification
                 Exit Sub
             Else
                 tbpageOtherdetails.PageVisible = True
-                Me.lousrOtherDetails.Dock = DockStyle.Fill
                 ' A new control replaces the old one, so every ticked group must be enabled again
                 ' below.
                 Me.lousrOtherDetails = New usrOtherDetails
+                Me.lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(Me.tbpageOtherdetails)
                 Me.tbpageOtherdetails.Controls.Clear()
                 Me.tbpageOtherdetails.Controls.Add(Me.lousrOtherDetails)
                 showOtherdetails()
@@ -217,10 +220,11 @@ Partial Public Class frmClmastModification
                 Exit Sub
             Else
                 tbpageOtherdetails.PageVisible = True
-                Me.lousrOtherDetails.Dock = DockStyle.Fill
                 ' A new control replaces the old one, so every ticked group must be enabled again
                 ' below.
                 Me.lousrOtherDetails = New usrOtherDetails
+                Me.lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(Me.tbpageOtherdetails)
                 Me.tbpageOtherdetails.Controls.Clear()
                 Me.tbpageOtherdetails.Controls.Add(Me.lousrOtherDetails)
                 showOtherdetails()
@@ -345,10 +349,11 @@ Partial Public Class frmClmastModification
     Private Sub chkCheckEntry_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCheckEntry.CheckStateChanged
         If chkCheckEntry.Checked = True Then
             tabpagecheckentry.PageVisible = True
-            Me.lousrcheckentry.Dock = DockStyle.Fill
             ' Each tick builds a fresh check-entry control, and this tab's previous contents are
             ' cleared.
             Me.lousrcheckentry = New usrCheckEntry
+            Me.lousrcheckentry.Dock = DockStyle.Fill
+            DisposePageControls(Me.tabpagecheckentry)
             Me.tabpagecheckentry.Controls.Clear()
             Me.tabpagecheckentry.Controls.Add(Me.lousrcheckentry)
             showcheckentrydetails()
@@ -372,9 +377,10 @@ Partial Public Class frmClmastModification
 
                 tabpageUserDefined.PageVisible = True
 
-                Me.lousruserdefined.Dock = DockStyle.Fill
                 ' A fresh control replaces the old one before showUserDefinedDetails runs.
                 Me.lousruserdefined = New UsrUserDefined
+                Me.lousruserdefined.Dock = DockStyle.Fill
+                DisposePageControls(Me.tabpageUserDefined)
                 Me.tabpageUserDefined.Controls.Clear()
                 Me.tabpageUserDefined.Controls.Add(Me.lousruserdefined)
 
@@ -400,10 +406,11 @@ Partial Public Class frmClmastModification
                 Exit Sub
             Else
                 tbpageOtherdetails2.PageVisible = True
-                Me.lousrOtherDetails2.Dock = DockStyle.Fill
                 ' A new control replaces the old one, so the location and coparcener groups must
                 ' also be re-enabled from their boxes below.
                 Me.lousrOtherDetails2 = New UsrOtherDetails2
+                Me.lousrOtherDetails2.Dock = DockStyle.Fill
+                DisposePageControls(Me.tbpageOtherdetails2)
                 Me.tbpageOtherdetails2.Controls.Clear()
                 Me.tbpageOtherdetails2.Controls.Add(Me.lousrOtherDetails2)
                 showOtherdetails()
@@ -446,8 +453,9 @@ Partial Public Class frmClmastModification
                 Exit Sub
             Else
                 tbpageOtherdetails2.PageVisible = True
-                Me.lousrOtherDetails2.Dock = DockStyle.Fill
                 Me.lousrOtherDetails2 = New UsrOtherDetails2
+                Me.lousrOtherDetails2.Dock = DockStyle.Fill
+                DisposePageControls(Me.tbpageOtherdetails2)
                 Me.tbpageOtherdetails2.Controls.Clear()
                 Me.tbpageOtherdetails2.Controls.Add(Me.lousrOtherDetails2)
                 showOtherdetails()
@@ -506,10 +514,11 @@ Partial Public Class frmClmastModification
                 Exit Sub
             Else
                 tbpageOtherdetails2.PageVisible = True
-                Me.lousrOtherDetails2.Dock = DockStyle.Fill
                 ' A new control replaces the old one, so every ticked group on the second tab must
                 ' be enabled again below.
                 Me.lousrOtherDetails2 = New UsrOtherDetails2
+                Me.lousrOtherDetails2.Dock = DockStyle.Fill
+                DisposePageControls(Me.tbpageOtherdetails2)
                 Me.tbpageOtherdetails2.Controls.Clear()
                 Me.tbpageOtherdetails2.Controls.Add(Me.lousrOtherDetails2)
                 showOtherdetails()
