@@ -22,10 +22,11 @@ Partial Public Class frmClmastModification
                 Exit Sub
             End If
             tbpageOtherdetails2.PageVisible = True
-            lousrOtherDetails2.Dock = DockStyle.Fill
             ' Each tick puts a fresh UsrOtherDetails2 on the tab, replacing the one that was
             ' there.
             lousrOtherDetails2 = New UsrOtherDetails2
+            lousrOtherDetails2.Dock = DockStyle.Fill
+            DisposePageControls(tbpageOtherdetails2)
             tbpageOtherdetails2.Controls.Clear()
             tbpageOtherdetails2.Controls.Add(lousrOtherDetails2)
             showkradirectotdetails()
@@ -226,10 +227,11 @@ Partial Public Class frmClmastModification
                 Exit Sub
             End If
             tbpageOtherdetails2.PageVisible = True
-            lousrOtherDetails2.Dock = DockStyle.Fill
             ' A fresh UsrOtherDetails2 replaces the tab's content, so the ticked change types are
             ' enabled again on it below.
             lousrOtherDetails2 = New UsrOtherDetails2
+            lousrOtherDetails2.Dock = DockStyle.Fill
+            DisposePageControls(tbpageOtherdetails2)
             tbpageOtherdetails2.Controls.Clear()
             tbpageOtherdetails2.Controls.Add(lousrOtherDetails2)
             showOtherdetails()
