@@ -88,6 +88,7 @@ Partial Public Class frmClmastModification
 
             For i As Integer = 0 To mFrmCheckEntry.RowCount - 1
                 If (mFrmCheckEntry.GetRowCellValue(i, "CODE_IDENTIFIER").ToString.Trim <> "") Then
+                    If sbInsert.Length > 0 Then sbInsert.Append(sNewDelimeter)
                     Select Case mFrmCheckEntry.GetRowCellValue(i, "CODE_IDENTIFIER").ToString.Trim
                         Case "CODE_IDENTIFIER1"
                             sbInsert.Append("CODE_IDENTIFIER1" & sCommaDelimeter)
@@ -106,11 +107,7 @@ Partial Public Class frmClmastModification
                     sbInsert.Append(mFrmCheckEntry.GetRowCellValue(i, "LATITUDE_HIGH").ToString.Trim & sCommaDelimeter)
                     sbInsert.Append(mFrmCheckEntry.GetRowCellValue(i, "LONGITUDE_HIGH").ToString.Trim & sCommaDelimeter)
                     sbInsert.Append(CurrentFirmNumber & sCommaDelimeter)
-                    If i = mFrmCheckEntry.RowCount - 1 Then
-                        sbInsert.Append("SSLCHECKENTRY")
-                    Else
-                        sbInsert.Append("SSLCHECKENTRY" & sNewDelimeter)
-                    End If
+                    sbInsert.Append("SSLCHECKENTRY")
                 End If
             Next
 
@@ -213,7 +210,7 @@ Partial Public Class frmClmastModification
     Public Function GetDocImgQueryCommon() As String
         Return "SELECT * FROM ldccmuser.tbltxtrefcl" +
            " WHERE COMMON_CLIENT_NO = " + CurrentCommonClientNumber.ToString +
-           " AND FIRM_NO = '" + CurrentTransNumber.ToString +
+           " AND FIRM_NO = '" + CurrentFirmNumber.ToString +
            "' OR COMMON_CLIENT_NO = " + CurrentCommonClientNumber.ToString +
            " AND TRANS_NO = '" + CurrentTransNumber.ToString + "'" +
            " ORDER BY COMMON_CLIENT_NO, FIRM_NO, CATEGORY_TYPE, CATEGORY_SEQ "
@@ -224,8 +221,8 @@ Partial Public Class frmClmastModification
             Dim substituteinquery As String = ""
             '    'check dulu datanya ada ga...
             If mCucat = "VIEWER" Then
-                substituteinquery = "SELECT * FROM ldccmuser.tbltxtrefcl2 WHERE COMMON_CLIENT_NO = " & CurrentFirmNumber & _
-                                    " AND FIRM_NO = " & CStr(CurrentCommonClientNumber) & _
+                substituteinquery = "SELECT * FROM ldccmuser.tbltxtrefcl2 WHERE COMMON_CLIENT_NO = " & CStr(CurrentCommonClientNumber) & _
+                                    " AND FIRM_NO = '" & CurrentFirmNumber & "'" & _
                                     " AND TRANS_NO = " & CStr(crni)
                 If CommonClient.cEncryptQuery = "Y" Then
                     CommonClient.cValueDate = CStr(Rnd())
