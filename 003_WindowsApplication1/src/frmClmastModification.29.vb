@@ -53,13 +53,12 @@ Partial Public Class frmClmastModification
             ' No rows leaves every label on its default text.
             If lopsdescdata.Rows.Count > 0 Then
                 For cnt As Integer = 0 To lopsdescdata.Rows.Count - 1
-                    ' Row positions start at 0 and label numbers start at 1, so the row at
-                    ' position 0 is tested against label 1.
-                    Dim index As Integer = cnt + 1
-                    ' A row is applied only when its number equals its position plus one. The rows
-                    ' must therefore arrive ordered from 1 with no gaps. If they are numbered 1,
-                    ' 2, 4, the row numbered 4 sits where 3 is expected and is skipped. A value
-                    ' CDbl cannot read throws, and every later label keeps its default.
+                    ' The label number is taken from the row itself, so rows may arrive in any
+                    ' order and with gaps.
+                    Dim index As Double = CDbl(lopsdescdata.Rows(cnt)(CareMsgFile.OnRead(1741941)).ToString)
+                    ' A row is applied to the label its own number names. If the rows are
+                    ' numbered 1, 2, 4, labels 1, 2 and 4 get names and label 3 keeps its default.
+                    ' A value CDbl cannot read throws, and every later label keeps its default.
                     If CDbl(lopsdescdata.Rows(cnt)(CareMsgFile.OnRead(1741941)).ToString) = index Then
                         Dim lcLabels1 As String = lopsdescdata.Rows(cnt)(CareMsgFile.OnRead(1741856)).ToString
                         Dim lcCheck As String = CareMsgFile.OnRead(2443076) & index & CareMsgFile.OnRead(2443119)
@@ -175,6 +174,7 @@ Partial Public Class frmClmastModification
             lousraddressDetails = New usrAddressDetails
             lousraddressDetails.Dock = DockStyle.Fill
             ' Clearing first leaves only one section control on the page after repeated ticks.
+            DisposePageControls(tabpageAddressdetails)
             tabpageAddressdetails.Controls.Clear()
             tabpageAddressdetails.Controls.Add(lousraddressDetails)
             ' The fill call comes last, once the field holds the new control that is already on
@@ -202,6 +202,7 @@ Partial Public Class frmClmastModification
             tbpageContactdetails.PageVisible = True
             loUsrcontactDetails = New usrContactDetails
             loUsrcontactDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageContactdetails)
             tbpageContactdetails.Controls.Clear()
             tbpageContactdetails.Controls.Add(loUsrcontactDetails)
             ShowAddressContactdetails()
@@ -227,6 +228,7 @@ Partial Public Class frmClmastModification
             tabpageClientdetails.PageVisible = True
             lousrClientDetails = New usrClientDetails
             lousrClientDetails.Dock = DockStyle.Fill
+            DisposePageControls(tabpageClientdetails)
             tabpageClientdetails.Controls.Clear()
             tabpageClientdetails.Controls.Add(lousrClientDetails)
             ShowAddressContactdetails()
@@ -252,6 +254,7 @@ Partial Public Class frmClmastModification
             tbpageDpdetails.PageVisible = True
             lousrDpDetails = New usrDpDetails
             lousrDpDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageDpdetails)
             tbpageDpdetails.Controls.Clear()
             tbpageDpdetails.Controls.Add(lousrDpDetails)
             showDPdetails()
@@ -278,6 +281,7 @@ Partial Public Class frmClmastModification
             tbpageBankdetails.PageVisible = True
             lousrBankDetails = New usrBankDetails
             lousrBankDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageBankdetails)
             tbpageBankdetails.Controls.Clear()
             tbpageBankdetails.Controls.Add(lousrBankDetails)
             showBankdetails()
@@ -303,6 +307,7 @@ Partial Public Class frmClmastModification
             tbpageNomineedetails.PageVisible = True
             lousrNomineeDetails = New usrNomineeDetails
             lousrNomineeDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageNomineedetails)
             tbpageNomineedetails.Controls.Clear()
             tbpageNomineedetails.Controls.Add(lousrNomineeDetails)
             shownomineedetails()
@@ -328,6 +333,7 @@ Partial Public Class frmClmastModification
             tbpageOtherdetails.PageVisible = True
             lousrOtherDetails = New usrOtherDetails
             lousrOtherDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageOtherdetails)
             tbpageOtherdetails.Controls.Clear()
             tbpageOtherdetails.Controls.Add(lousrOtherDetails)
             showOtherdetails()
@@ -353,11 +359,18 @@ Partial Public Class frmClmastModification
             tbpageProxydetails.PageVisible = True
             lousrproxyDetails = New usrProxyDetails
             lousrproxyDetails.Dock = DockStyle.Fill
+            DisposePageControls(tbpageProxydetails)
             tbpageProxydetails.Controls.Clear()
             tbpageProxydetails.Controls.Add(lousrproxyDetails)
             showProxydetails()
         Else
             tbpageProxydetails.PageVisible = False
         End If
+    End Sub
+
+    Private Sub DisposePageControls(ByVal loParent As Control)
+        For lnPos As Integer = loParent.Controls.Count - 1 To 0 Step -1
+            loParent.Controls(lnPos).Dispose()
+        Next
     End Sub
 End Class
