@@ -173,17 +173,15 @@ Partial Public Class frmClmastModification
 
     Private Sub btnLoadDoc_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles btnLoadDoc.ButtonClick
 
-        ' The previous viewer controls are removed first, so that only one document is shown in
-        ' the panel.
-        pnlImage.Controls.Remove(pdfVwer)
-        pnlImage.Controls.Remove(picDocImage)
-
         mbpicedited = False
         OpenFileDialog1.FileName = prouserright(5403)
         OpenFileDialog1.Filter = prouserright(3438427)
-        ' If the dialog is cancelled, the rest of the method still runs, using whatever path
-        ' btnLoadDoc already holds.
+        ' If the dialog is cancelled, the method ends and the panel keeps the document it shows.
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ' The previous viewer controls are removed first, so that only one document is shown in
+            ' the panel.
+            pnlImage.Controls.Remove(pdfVwer)
+            pnlImage.Controls.Remove(picDocImage)
 
             Dim extension As String = IO.Path.GetExtension(OpenFileDialog1.FileName)
             If UCase(extension) = prouserright(1902331) Then
@@ -194,10 +192,14 @@ Partial Public Class frmClmastModification
                 mstrImagefilename = OpenFileDialog1.SafeFileName
                 picDocImage.Dock = DockStyle.Fill
                 ' Image.FromFile keeps the source file open until the image is disposed.
+                Dim oldImage As Image = picDocImage.Image
                 picDocImage.Image = Image.FromFile(OpenFileDialog1.FileName)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
                 pnlImage.Controls.Add(picDocImage)
             End If
 
+        Else
+            Exit Sub
         End If
 
         Dim mstrsql As String = ""
@@ -219,9 +221,8 @@ Partial Public Class frmClmastModification
 
             fillclientlistshowall(prouserright(1135321))
 
-            ' With no rows in the grid, row 0 returns Nothing. ToString then raises an error, and
-            ' the Catch reports it.
-            If btnLoadDoc.Text.Trim <> grVwClientList.GetRowCellValue(0, prouserright(3425223)).ToString.Trim Then
+            ' With no rows in the grid, row 0 is not read and the new document is added.
+            If grVwClientList.RowCount = 0 OrElse btnLoadDoc.Text.Trim <> grVwClientList.GetRowCellValue(0, prouserright(3425223)).ToString.Trim Then
 
                 mstrsql = ""
                 mstrsql = mstrsql & prouserright(3438551)
@@ -278,15 +279,17 @@ Partial Public Class frmClmastModification
 
             '------According to Ticket 11845------'
             If File.Exists(destinationFilePath) Then
-                ' An existing file is deleted only when the user answers Yes. Either answer still
-                ' goes on to the copy.
+                ' An existing file is deleted only when the user answers Yes. Answering No ends
+                ' the method without copying.
                 If XtraMessageBox.Show(prouserright(3438668), prouserright(1127371) & Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Kill(destinationFilePath)
+                Else
+                    Exit Sub
                 End If
             End If
 
-            ' Passing True to File.Copy overwrites any file already at mstrlettercopypath.
-            File.Copy(mstrfilePath, mstrlettercopypath, True)
+            ' Passing True to File.Copy overwrites any file already at destinationFilePath.
+            File.Copy(sourceFilePath, destinationFilePath, True)
 
         Catch ex As Exception
             HandleException(ex, Me)
