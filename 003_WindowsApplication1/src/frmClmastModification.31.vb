@@ -47,12 +47,14 @@ Partial Public Class frmClmastModification
                 Exit Sub
             End If
             tbpagesegmentdetails.PageVisible = True
-            lousrsegmentdetails.Dock = DockStyle.Fill
+            Dim oldSegmentDetails As usrSegmentDetails = lousrsegmentdetails
             lousrsegmentdetails = New usrSegmentDetails
+            lousrsegmentdetails.Dock = DockStyle.Fill
             ' Clearing before adding keeps one usrSegmentDetails on the page, and each tick
             ' replaces it.
             tbpagesegmentdetails.Controls.Clear()
             tbpagesegmentdetails.Controls.Add(lousrsegmentdetails)
+            If oldSegmentDetails IsNot Nothing Then oldSegmentDetails.Dispose()
             showSegmentdetails()
         Else
             tbpagesegmentdetails.PageVisible = False
@@ -86,12 +88,14 @@ Partial Public Class frmClmastModification
                 Exit Sub
             End If
             tbpageOtherdetails.PageVisible = True
-            lousrOtherDetails.Dock = DockStyle.Fill
+            Dim oldOtherDetails As usrOtherDetails = lousrOtherDetails
             ' Each tick builds a new usrOtherDetails. Clearing the page first keeps only one panel
             ' hosted on it.
             lousrOtherDetails = New usrOtherDetails
+            lousrOtherDetails.Dock = DockStyle.Fill
             tbpageOtherdetails.Controls.Clear()
             tbpageOtherdetails.Controls.Add(lousrOtherDetails)
+            If oldOtherDetails IsNot Nothing Then oldOtherDetails.Dispose()
             showOtherdetails()
             lousrOtherDetails.grpMarginTrading.Enabled = True
 
@@ -158,10 +162,12 @@ Partial Public Class frmClmastModification
             End If
 
             tbpageOtherdetails.PageVisible = True
-            lousrOtherDetails.Dock = DockStyle.Fill
+            Dim oldOtherDetails As usrOtherDetails = lousrOtherDetails
             lousrOtherDetails = New usrOtherDetails
+            lousrOtherDetails.Dock = DockStyle.Fill
             tbpageOtherdetails.Controls.Clear()
             tbpageOtherdetails.Controls.Add(lousrOtherDetails)
+            If oldOtherDetails IsNot Nothing Then oldOtherDetails.Dispose()
             showOtherdetails()
             lousrOtherDetails.grpsebiretain.Enabled = True
 
@@ -214,10 +220,12 @@ Partial Public Class frmClmastModification
                 Exit Sub
             End If
             tbpageOtherdetails.PageVisible = True
-            lousrOtherDetails.Dock = DockStyle.Fill
+            Dim oldOtherDetails As usrOtherDetails = lousrOtherDetails
             lousrOtherDetails = New usrOtherDetails
+            lousrOtherDetails.Dock = DockStyle.Fill
             tbpageOtherdetails.Controls.Clear()
             tbpageOtherdetails.Controls.Add(lousrOtherDetails)
+            If oldOtherDetails IsNot Nothing Then oldOtherDetails.Dispose()
             showOtherdetails()
             lousrOtherDetails.grpPromotionSms.Enabled = True
 
@@ -271,10 +279,12 @@ Partial Public Class frmClmastModification
                 Exit Sub
             End If
             tbpageOtherdetails.PageVisible = True
-            lousrOtherDetails.Dock = DockStyle.Fill
+            Dim oldOtherDetails As usrOtherDetails = lousrOtherDetails
             lousrOtherDetails = New usrOtherDetails
+            lousrOtherDetails.Dock = DockStyle.Fill
             tbpageOtherdetails.Controls.Clear()
             tbpageOtherdetails.Controls.Add(lousrOtherDetails)
+            If oldOtherDetails IsNot Nothing Then oldOtherDetails.Dispose()
             showOtherdetails()
             lousrOtherDetails.grpIncomeDetails.Enabled = True
 
@@ -329,10 +339,12 @@ Partial Public Class frmClmastModification
                 Exit Sub
             End If
             tbpageOtherdetails.PageVisible = True
-            lousrOtherDetails.Dock = DockStyle.Fill
+            Dim oldOtherDetails As usrOtherDetails = lousrOtherDetails
             lousrOtherDetails = New usrOtherDetails
+            lousrOtherDetails.Dock = DockStyle.Fill
             tbpageOtherdetails.Controls.Clear()
             tbpageOtherdetails.Controls.Add(lousrOtherDetails)
+            If oldOtherDetails IsNot Nothing Then oldOtherDetails.Dispose()
             showOtherdetails()
             lousrOtherDetails.grprunningauthodetails.Enabled = True
 
@@ -384,10 +396,12 @@ Partial Public Class frmClmastModification
                 Exit Sub
             End If
             tbpageOtherdetails.PageVisible = True
-            lousrOtherDetails.Dock = DockStyle.Fill
+            Dim oldOtherDetails As usrOtherDetails = lousrOtherDetails
             lousrOtherDetails = New usrOtherDetails
+            lousrOtherDetails.Dock = DockStyle.Fill
             tbpageOtherdetails.Controls.Clear()
             tbpageOtherdetails.Controls.Add(lousrOtherDetails)
+            If oldOtherDetails IsNot Nothing Then oldOtherDetails.Dispose()
             showOtherdetails()
             lousrOtherDetails.grpclientstatus.Enabled = True
 
