@@ -45,11 +45,14 @@ Partial Public Class frmClmastModification
                 chkOnlineDiet.Checked = False
             Else
                 tbpageOtherdetails.PageVisible = True
-                lousrOtherDetails.Dock = DockStyle.Fill
                 ' Each tick replaces the page content with a fresh usrOtherDetails, so every group
                 ' starts in its default state. The checks below re-enable the group of each box
                 ' that is still ticked, otherwise earlier selections would be lost.
                 lousrOtherDetails = New usrOtherDetails
+                lousrOtherDetails.Dock = DockStyle.Fill
+                Do While tbpageOtherdetails.Controls.Count > 0
+                    tbpageOtherdetails.Controls(0).Dispose()
+                Loop
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -106,10 +109,11 @@ Partial Public Class frmClmastModification
                 chkMobileTrading.Checked = False
             Else
                 tbpageOtherdetails.PageVisible = True
-                lousrOtherDetails.Dock = DockStyle.Fill
                 ' A fresh usrOtherDetails resets every group. The checks below restore the groups
                 ' whose boxes are still ticked.
+                lousrOtherDetails.Dispose()
                 lousrOtherDetails = New usrOtherDetails
+                lousrOtherDetails.Dock = DockStyle.Fill
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -164,10 +168,11 @@ Partial Public Class frmClmastModification
                 chkSchemecode.Checked = False
             Else
                 tbpageOtherdetails.PageVisible = True
-                lousrOtherDetails.Dock = DockStyle.Fill
                 ' A fresh usrOtherDetails resets every group. The checks below restore the groups
                 ' whose boxes are still ticked.
+                lousrOtherDetails.Dispose()
                 lousrOtherDetails = New usrOtherDetails
+                lousrOtherDetails.Dock = DockStyle.Fill
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -308,8 +313,9 @@ Partial Public Class frmClmastModification
     Private Sub chkCheckEntry_CheckedChanged(sender As Object, e As EventArgs) Handles chkCheckEntry.CheckStateChanged
         If chkCheckEntry.Checked = True Then
             tabpagecheckentry.PageVisible = True
-            lousrcheckentry.Dock = DockStyle.Fill
+            lousrcheckentry.Dispose()
             lousrcheckentry = New usrCheckEntry
+            lousrcheckentry.Dock = DockStyle.Fill
             ' Clearing before adding keeps a single instance on the page. buildcheckcategory then
             ' fills the new instance.
             tabpagecheckentry.Controls.Clear()
@@ -330,8 +336,9 @@ Partial Public Class frmClmastModification
                 chkUserDefined.Checked = False
             Else
                 tabpageUserDefined.PageVisible = True
-                lousruserdefined.Dock = DockStyle.Fill
+                lousruserdefined.Dispose()
                 lousruserdefined = New UsrUserDefined
+                lousruserdefined.Dock = DockStyle.Fill
                 ' The page is rebuilt on every tick, so any values entered earlier on it are
                 ' discarded.
                 tabpageUserDefined.Controls.Clear()
@@ -353,8 +360,9 @@ Partial Public Class frmClmastModification
                 chkAdharUpdate.Checked = False
             Else
                 tbpageOtherdetails2.PageVisible = True
-                lousrOtherDetails2.Dock = DockStyle.Fill
+                lousrOtherDetails2.Dispose()
                 lousrOtherDetails2 = New UsrOtherDetails2
+                lousrOtherDetails2.Dock = DockStyle.Fill
                 ' A fresh UsrOtherDetails2 resets all five groups. The checks below re-enable
                 ' those whose boxes are still ticked.
                 tbpageOtherdetails2.Controls.Clear()
@@ -399,8 +407,9 @@ Partial Public Class frmClmastModification
                 chkCategoryChange.Checked = False
             Else
                 tbpageOtherdetails2.PageVisible = True
-                lousrOtherDetails2.Dock = DockStyle.Fill
+                lousrOtherDetails2.Dispose()
                 lousrOtherDetails2 = New UsrOtherDetails2
+                lousrOtherDetails2.Dock = DockStyle.Fill
                 ' A fresh UsrOtherDetails2 resets all five groups, and the checks below restore
                 ' them from the boxes.
                 tbpageOtherdetails2.Controls.Clear()
