@@ -17,11 +17,12 @@ Partial Public Class frmClmastModification
                 Exit Sub
             Else
                 tbpageOtherdetails2.PageVisible = True
-                lousrOtherDetails2.Dock = DockStyle.Fill
+                lousrOtherDetails2.Dispose()
                 ' A new UsrOtherDetails2 replaces the one on the page, so group states set earlier
                 ' are lost. The checks that follow re-enable the group of every box that is still
                 ' ticked.
                 lousrOtherDetails2 = New UsrOtherDetails2
+                lousrOtherDetails2.Dock = DockStyle.Fill
                 tbpageOtherdetails2.Controls.Clear()
                 tbpageOtherdetails2.Controls.Add(lousrOtherDetails2)
                 showOtherdetails()
@@ -68,10 +69,11 @@ Partial Public Class frmClmastModification
             Else
 
                 tbpageOtherdetails2.PageVisible = True
-                lousrOtherDetails2.Dock = DockStyle.Fill
+                lousrOtherDetails2.Dispose()
                 ' The control is rebuilt from scratch, so every ticked box must re-enable its own
                 ' group below.
                 lousrOtherDetails2 = New UsrOtherDetails2
+                lousrOtherDetails2.Dock = DockStyle.Fill
                 tbpageOtherdetails2.Controls.Clear()
                 tbpageOtherdetails2.Controls.Add(lousrOtherDetails2)
                 OtherDetails2()
@@ -269,10 +271,11 @@ Partial Public Class frmClmastModification
                 Exit Sub
             Else
                 tbpageOtherdetails2.PageVisible = True
-                lousrOtherDetails2.Dock = DockStyle.Fill
+                lousrOtherDetails2.Dispose()
                 ' The fresh control starts with no groups enabled, so the ticked boxes are
                 ' re-applied below.
                 lousrOtherDetails2 = New UsrOtherDetails2
+                lousrOtherDetails2.Dock = DockStyle.Fill
                 tbpageOtherdetails2.Controls.Clear()
                 tbpageOtherdetails2.Controls.Add(lousrOtherDetails2)
                 showOtherdetails()
@@ -338,7 +341,7 @@ Partial Public Class frmClmastModification
         If validChars <> "" Then
             ' The key is uppercased before the lookup, so the lowercase letters in each set never
             ' change the result.
-            If validChars.IndexOf(UCase(e.KeyChar.ToString())) >= 0 Then
+            If validChars.IndexOf(UCase(e.KeyChar.ToString())) < 0 AndAlso Not Char.IsControl(e.KeyChar) Then
                 Dim eResult As DialogResult = XtraMessageBox.Show("Please Enter only AlphaNumeric Characters  ", Me.Text)
                 ' Replacing the key with a null character drops the keystroke after the message
                 ' closes.
