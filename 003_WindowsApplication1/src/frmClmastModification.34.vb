@@ -40,6 +40,7 @@ Partial Public Class frmClmastModification
                 Exit Sub
             End If
             Dim objWriter As New System.IO.StreamWriter(SaveFileDialog1.FileName)
+            Try
 
             ' The query does not use any grid values, so it runs once, for the first matching row.
             ' The first loop ensured that such a row exists.
@@ -70,6 +71,11 @@ Partial Public Class frmClmastModification
                 End If
             Next
 
+            If vserrmsg <> "" Then
+                MessageBox.Show(vserrmsg)
+                Exit Sub
+            End If
+
             If (dt.Rows.Count <> 0) Then
                 For rowCount = 0 To dt.Rows.Count - 1
 
@@ -92,7 +98,9 @@ Partial Public Class frmClmastModification
 
             ' Closing the file here releases it before the second dialog opens.
             objWriter.Flush()
-            objWriter.Close()
+            Finally
+                objWriter.Close()
+            End Try
 
             ' The time is read again here, so the stamp can differ from the first file's name.
             vsfilename1 = "ClmastSaved_" & TimeOfDay.ToString("HHmmss") & ".txt"
@@ -105,6 +113,7 @@ Partial Public Class frmClmastModification
                 Exit Sub
             End If
             Dim objWriter1 As New System.IO.StreamWriter(SaveFileDialog1.FileName)
+            Try
 
             For rowCount = 0 To lousrsegmentdetails.grvwsegment.RowCount - 1
 
@@ -131,6 +140,10 @@ Partial Public Class frmClmastModification
                     Exit For
                 End If
             Next
+            If vserrmsg <> "" Then
+                MessageBox.Show(vserrmsg)
+                Exit Sub
+            End If
             If (dt2.Rows.Count <> 0) Then
                 For rowCount = 0 To dt2.Rows.Count - 1
                     LogText = Trim(dt2.Rows(rowCount)("SCN_COMMAND")) & ","
@@ -146,7 +159,9 @@ Partial Public Class frmClmastModification
             End If
 
             objWriter1.Flush()
-            objWriter1.Close()
+            Finally
+                objWriter1.Close()
+            End Try
         End If
     End Sub
 
