@@ -40,7 +40,7 @@ Partial Public Class frmClmastModification
                         .SearchSQL = mcSql
 
                         ' Each entry is label§column, and entries are separated by ¥.
-                        .SearchFiledsList = "Client Code§tblclmast.cClientCode¥Common ClientNumber§tblclmast.ncommonclientnumber¥Firm Number§tblldcldetails.cfirmnumberr¥Client Name§tblclmast.cclientname¥Pan Number§tblcldetails.cpannumber¥Ld Code§tblldcldetails.cowncode¥UCC Code§tblldcldetails.cterminalid¥Inward No§tblclientinward.nserialno "
+                        .SearchFiledsList = "Client Code§tblclmast.cClientCode¥Common ClientNumber§tblclmast.ncommonclientnumber¥Firm Number§tblldcldetails.cfirmnumber¥Client Name§tblclmast.cclientname¥Pan Number§tblcldetails.cpannumber¥Ld Code§tblldcldetails.cowncode¥UCC Code§tblldcldetails.cterminalid¥Inward No§tblclientinward.nserialno "
 
                         .ShowDialog(Me)
                     End With
@@ -58,6 +58,7 @@ Partial Public Class frmClmastModification
                         showClientDetails("0", mArr(2), mArr(3), mArr(8), mArr(7))
                     End If
 
+                    fclsfind.Dispose()
                     fclsfind = Nothing
 
                 End If
@@ -78,7 +79,7 @@ Partial Public Class frmClmastModification
                         "       cldetail.cfirmnumber as ""FirmNumber"", " & _
                         "       clupdate.cclientcode as ""ClientCode"",  ldcldetails.cterminalid AS ""UCC Code"" , " & _
                         "       clmast.cclientname as ""ClientName"", " & _
-                        "       ldcldetails.cterminalid as ""LdCodeNo"" , " & _
+                        "       ldcldetails.cowncode as ""LdCodeNo"" , " & _
                         "        tblcldetails.cpannumber as ""PanNumber"" , " & _
                         "       clupdate.cpcrrequestno as ""PCRRequestNo"", " & _
                         "       case cldetail.nreqtype " & _
@@ -220,6 +221,7 @@ Partial Public Class frmClmastModification
                     showClientDetails(mArr(0), mArr(1), mArr(2), Nothing, Nothing)
                 End If
 
+                fclsfind.Dispose()
                 fclsfind = Nothing
 
             End If
