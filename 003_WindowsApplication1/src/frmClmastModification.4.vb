@@ -105,10 +105,10 @@ Partial Public Class frmClmastModification
             End If
             lsSchemeCodeExists = ""
             leproxyexists = False
-            ' Only controls placed directly in PanelControl2 are visited, and a RadioGroup counts
+            ' Only controls placed directly in PanelControl2 are visited, and a check box counts
             ' once it reports Checked. objctrl is an Object, so Checked is resolved at run time.
             For Each objctrl In PanelControl2.Controls
-                If objctrl.GetType.FullName = "DevExpress.XtraEditors.RadioGroup" Then
+                If objctrl.GetType.FullName = "DevExpress.XtraEditors.CheckEdit" Or objctrl.GetType.FullName = "System.Windows.Forms.CheckBox" Then
                     If objctrl.Checked = True Then
                         leproxyexists = True
                     End If
@@ -171,7 +171,7 @@ Partial Public Class frmClmastModification
                 End If
             ElseIf Me.leoption.Text = "Transaction Authorisation Request" Or Me.leoption.Text = "UCC Modification" Then
                 lsSchemeCodeExists = ""
-                lsSchemeCodeExists = "select ldid from Clmast_Modification where firm_id='" & CurrentFirmNumber & "' and clientid=" & CurrentCommonClientNumber & " and transid=" & CurrentTransNumber & " and status <> 'Authorized'"
+                lsSchemeCodeExists = "select ldid from Clmast_Modification where firm_id='" & CurrentFirmNumber & "' and clientid=" & CurrentCommonClientNumber & " and transid=" & CurrentTransNumber & " and status <> 'Authorised'"
                 If CommandText.CurrentDbSystem = "38015" Then
                     CommandText.rno = Rnd()
                     lsSchemeCodeExists = lsSchemeCodeExists & " and ldid=" & CommandText.rno
@@ -361,7 +361,7 @@ Partial Public Class frmClmastModification
                             Return
                         End If
                     End If
-                    If loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim <> "SelEmail" Or loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim <> "SelectMob" Or loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim <> "" Or loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim <> "" Then
+                    If (loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim <> "SelEmail" And loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim <> "") Or (loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim <> "SelectMob" And loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim <> "") Then
                         If Not loUsrcontactDetails.chkFamilyFlag.Checked Then
                             Dim LsMessage As DialogResult = XtraMessageBox.Show("Make family as Yes", showmessage)
                             Dim bnMsgFocus2 As Boolean
@@ -375,7 +375,7 @@ Partial Public Class frmClmastModification
                         lsSchemeCodeExists = "Select scheme_code, mobile_no,relation"
                         lsSchemeCodeExists += " from ccmt07a"
                         lsSchemeCodeExists += " where"
-                        lsSchemeCodeExists = lsSchemeCodeExists & " scheme_code='" & loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim.Replace("'", "''") & "' and relation='Self' and Client_ID <> " & CurrentCommonClientNumber
+                        lsSchemeCodeExists = lsSchemeCodeExists & " mobile_no='" & loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim.Replace("'", "''") & "' and relation='Self' and Client_ID <> " & CurrentCommonClientNumber
                         If CommandText.CurrentDbSystem = "38015" Then
                             CommandText.rno = Rnd()
                             lsSchemeCodeExists = lsSchemeCodeExists & " and ldid=" & CommandText.rno
@@ -398,7 +398,7 @@ Partial Public Class frmClmastModification
                         lsSchemeCodeExists = "Select scheme_code, email_id,relation"
                         lsSchemeCodeExists += " from ccmt07a"
                         lsSchemeCodeExists += " where"
-                        lsSchemeCodeExists = lsSchemeCodeExists & " scheme_code='" & loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim.Replace("'", "''") & "' and relation='Self' and Client_ID <> " & CurrentCommonClientNumber
+                        lsSchemeCodeExists = lsSchemeCodeExists & " email_id='" & loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim.Replace("'", "''") & "' and relation='Self' and Client_ID <> " & CurrentCommonClientNumber
                         If CommandText.CurrentDbSystem = "38015" Then
                             CommandText.rno = Rnd()
                             lsSchemeCodeExists = lsSchemeCodeExists & " and ldid=" & CommandText.rno
@@ -832,7 +832,7 @@ Partial Public Class frmClmastModification
                         End If
                     Next
                     For icount2 = 0 To lousrDpDetails.grVwdpdetails.RowCount - 1
-                        If Not (lousrDpDetails.grVwdpdetails.GetRowCellValue(icount2, "DP ID")).ToString.Trim = 0 And (lousrDpDetails.grVwdpdetails.GetRowCellValue(icount2, "ldprimary")).ToString.Trim = "Yes" Then
+                        If ((lousrDpDetails.grVwdpdetails.GetRowCellValue(icount2, "DP ID")).ToString.Trim = "" Or (lousrDpDetails.grVwdpdetails.GetRowCellValue(icount2, "DP ID")).ToString.Trim = "0") And (lousrDpDetails.grVwdpdetails.GetRowCellValue(icount2, "ldprimary")).ToString.Trim = "Yes" Then
                             XtraMessageBox.Show("DP ID Can not be  blank", showmessage)
                             Return
                         End If
@@ -896,13 +896,13 @@ Partial Public Class frmClmastModification
                     End If
                 End If
                 ' Only rows with an account number are checked. A non-empty ld_micrcode must be
-                ' exactly 11 characters, and a non-empty ld_IfseCode exactly 9. Blank codes pass.
+                ' exactly 9 characters, and a non-empty ld_IfseCode exactly 11. Blank codes pass.
                 If chkbankdetails.Checked Then
                     Dim ibanl As Integer
                     For ibanl = 0 To lousrBankDetails.grvwldbankdetails.RowCount - 1
                         If (lousrBankDetails.grvwldbankdetails.GetRowCellValue(ibanl, "Colm_BankAcNo")).ToString.Trim <> "" Then
                             If ((lousrBankDetails.grvwldbankdetails.GetRowCellValue(ibanl, "ld_micrcode")).ToString.Trim.Length > 0) Then
-                                If ((lousrBankDetails.grvwldbankdetails.GetRowCellValue(ibanl, "ld_micrcode")).ToString.Trim.Length <> 11) Then
+                                If ((lousrBankDetails.grvwldbankdetails.GetRowCellValue(ibanl, "ld_micrcode")).ToString.Trim.Length <> 9) Then
                                     Dim LsMessage As DialogResult = XtraMessageBox.Show("Enter Correct Micr Code", "Micr Code")
                                     Return
                                 End If
@@ -910,7 +910,7 @@ Partial Public Class frmClmastModification
                         End If
                         If (lousrBankDetails.grvwldbankdetails.GetRowCellValue(ibanl, "Colm_BankAcNo")).ToString.Trim <> "" Then
                             If ((lousrBankDetails.grvwldbankdetails.GetRowCellValue(ibanl, "ld_IfseCode")).ToString.Trim.Length > 0) Then
-                                If ((lousrBankDetails.grvwldbankdetails.GetRowCellValue(ibanl, "ld_IfseCode")).ToString.Trim.Length <> 9) Then
+                                If ((lousrBankDetails.grvwldbankdetails.GetRowCellValue(ibanl, "ld_IfseCode")).ToString.Trim.Length <> 11) Then
                                     Dim LsMessage As DialogResult = XtraMessageBox.Show("Enter Correct Ifse Code", "Ifse Code")
                                     Return
                                 End If
