@@ -145,6 +145,12 @@ Partial Public Class frmClmastModification
 
 
 
+            ' This only warns. The save goes on, and the location change is not carried into
+            ' LD.
+            If chkLocationChange.Checked And leoption.Text = "Update In LD" Then
+                XtraMessageBox.Show("Location can not be change in LD, please do it manually from LD", "ZENSATRO - Validation")
+            End If
+
             ' The field checks run only for options outside these five stages, which includes
             ' "Punch". The verify, update, reject and discard stages go straight to submission
             ' with no field checks.
@@ -322,7 +328,7 @@ Partial Public Class frmClmastModification
                         End If
                     End If
 
-                    If Not loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "notprovided@notprovided.com" Or Not loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "6666666666" Or Not loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "" Or Not loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "" Then
+                    If (Not loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "notprovided@notprovided.com" And Not loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "") Or (Not loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "6666666666" And Not loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "") Then
                         If Not loUsrcontactDetails.chkFamilyFlag.Checked Then
                             XtraMessageBox.Show("Please Select Family Flag In Contact Details", "ZENSATRO - Validation")
                             loUsrcontactDetails.chkFamilyFlag.Focus()
@@ -368,8 +374,8 @@ Partial Public Class frmClmastModification
                     End If
 
                     ' The first matching branch wins. "Sms+Email" needs both email and mobile to
-                    ' be non-empty and different from their fixed literals. Both at the literals,
-                    ' or both empty, gives "None". The later Sms and Email branches are reached
+                    ' be non-empty and different from their fixed literals. Each of them empty or
+                    ' at its literal gives "None". The later Sms and Email branches are reached
                     ' only after those cases have been ruled out. EditValue and Text are both set
                     ' so the lookup and its display agree.
                     If Not loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "notprovided@notprovided.com" And Not loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "6666666666" And Not loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "" And Not loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "" Then
@@ -378,7 +384,7 @@ Partial Public Class frmClmastModification
                     ElseIf loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "notprovided@notprovided.com" And loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "6666666666" Then
                         loUsrcontactDetails.leTypeOfServices.EditValue = "None"
                         loUsrcontactDetails.leTypeOfServices.Text = "None"
-                    ElseIf loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "" And loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "" Then
+                    ElseIf (loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "" Or loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "notprovided@notprovided.com") And (loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "" Or loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "6666666666") Then
                         loUsrcontactDetails.leTypeOfServices.EditValue = "None"
                         loUsrcontactDetails.leTypeOfServices.Text = "None"
                     ElseIf loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "notprovided@notprovided.com" And Not loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "" Then
@@ -413,8 +419,8 @@ Partial Public Class frmClmastModification
                             If loUsrcontactDetails.ctxtMobile.Properties.AccessibleDescription.Trim = "" Or loUsrcontactDetails.ctxtEmailId.Properties.AccessibleDescription.Trim = "" Then
                                 XtraMessageBox.Show("Please select Mobile and Email in Contact Details", "ZENSATRO - Validation")
                                 If XtraMessageBox.Show("Do you want to change Contact Details ", "ZENSATRO - Validation", MessageBoxButtons.YesNo) = DialogResult.Yes Then
-                                    chkClientDetails.Enabled = True
-                                    chkClientDetails.Checked = True
+                                    chkContactDetails.Enabled = True
+                                    chkContactDetails.Checked = True
                                 End If
                                 Exit Sub
                             End If
@@ -427,8 +433,8 @@ Partial Public Class frmClmastModification
                             If moaddressconDataTable.Rows(0)("CMOBILENUMBER").ToString.Trim = "" Or moaddressconDataTable.Rows(0)("CEMAILADDRESS").ToString.Trim = "" Then
                                 XtraMessageBox.Show("Please select Mobile and Email in Contact Details", "ZENSATRO - Validation")
                                 If XtraMessageBox.Show("Do you want to change Contact Details ", "ZENSATRO - Validation", MessageBoxButtons.YesNo) = DialogResult.Yes Then
-                                    chkClientDetails.Enabled = True
-                                    chkClientDetails.Checked = True
+                                    chkContactDetails.Enabled = True
+                                    chkContactDetails.Checked = True
                                 End If
                                 Exit Sub
                             End If
@@ -929,12 +935,6 @@ Partial Public Class frmClmastModification
                             End If
                         End If
                     Next
-                End If
-
-                ' This only warns. The save goes on, and the location change is not carried into
-                ' LD.
-                If chkLocationChange.Checked And leoption.Text = "Update In LD" Then
-                    XtraMessageBox.Show("Location can not be change in LD, please do it manually from LD", "ZENSATRO - Validation")
                 End If
 
                 ''*** Change on -- 21-09-2017 **
