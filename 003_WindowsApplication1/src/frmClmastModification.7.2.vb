@@ -556,6 +556,8 @@ Partial Public Class frmClmastModification
 
         Catch ex
             CatchOperations(ex, Me)
+        Finally
+            If frmBrowse IsNot Nothing Then frmBrowse.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -590,6 +592,7 @@ Partial Public Class frmClmastModification
                 ' each new request.
                 If mocheckdetailsdatatable Is Nothing Then
                     mocheckdetailsdatatable = LD_DataTable(tempSQLString, gcUserId, gcUserPass, gcDataString(0), tmpstr)
+                End If
                     ' The flag ends True when a "Margin Trading" row exists or when no rows come
                     ' back. It stays False only when rows exist and none of them is "Margin
                     ' Trading".
@@ -606,7 +609,6 @@ Partial Public Class frmClmastModification
                         ' SetStockHoldetails below.
                         marginsscflag = True
                     End If
-                End If
 
                 ' This adds a placeholder "Margin Trading" row with NTRANSACTIONNO 5, amount 0,
                 ' cheque number "0" and bounce "N". The union's eleven columns must match the
