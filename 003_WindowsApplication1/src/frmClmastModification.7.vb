@@ -17,13 +17,14 @@ Partial Public Class frmClmastModification
 #Region " Private Methods "
 
     Private Sub ShowBrowser()
+        Dim loCommonBrowser As FrmCommonBrowse
         Try
             Dim lcQuery As String = ""
-            Dim loCommonBrowser As New FrmCommonBrowse()
+            loCommonBrowser = New FrmCommonBrowse()
             OpenClientConnection()
             If goOptions.ceEnterpriseSetting.ToString().Trim() = "IDEAL" Then
                 If mCucat = "IB" Then
-                    lcQuery = "select distinct pan fROM ocrdpms (nolock)   "
+                    lcQuery = "select distinct pan fROM ocrdpms (nolock) where 1=1  "
                     If goOptions.ceEnterpriseSetting = goOptions.EnterpriseSetting.OBCM Then
                         lcQuery = lcQuery & goOptions.GetBranchCondition("dpm_bcode", "")
                     End If
@@ -158,6 +159,8 @@ Partial Public Class frmClmastModification
             ' owner, and the rest of the method is skipped.
             goOptions.HandleException(ex, Me)
 
+        Finally
+            If loCommonBrowser IsNot Nothing Then loCommonBrowser.Dispose()
         End Try
     End Sub
 
@@ -177,7 +180,7 @@ Partial Public Class frmClmastModification
                 lccheck = False
                 lcQuery = lcQuery & "SELECT distinct Cash_bank_accno Acc_no,ANIC_NAME AS Bank_name, "
                 lcQuery = lcQuery & " DPM_DPID+'-'+DPM_CLIENT_BBOID DpId_ClId, legal_name DP_NAME fROM dpHolder_Cm(nolock)  "
-                lcQuery = lcQuery & " where dpM_dpid='" & CurrentCommonClientNumber
+                lcQuery = lcQuery & " where dpM_dpid='" & CurrentCommonClientNumber & "'"
                 If InStr(mCUcode, "") > 0 Then
                     lcQuery = lcQuery & ""
                 Else
@@ -214,7 +217,7 @@ Partial Public Class frmClmastModification
                     lcQuery = ""
                     lcQuery = lcQuery & "SELECT distinct Cash_bank_accno Acc_no,ANIC_NAME AS Bank_name, "
                     lcQuery = lcQuery & " DPM_DPID+'-'+DPM_CLIENT_BBOID DpId_ClId, legal_name DP_NAME fROM dpHolder_Cm(nolock)  "
-                    lcQuery = lcQuery & " where dpM_dpid='" & CurrentCommonClientNumber
+                    lcQuery = lcQuery & " where dpM_dpid='" & CurrentCommonClientNumber & "'"
                     If InStr(mCUcode, "") > 0 Then
                         lcQuery = lcQuery & ""
                     Else
@@ -223,6 +226,13 @@ Partial Public Class frmClmastModification
                     lcQuery = lcQuery & ""
                     lcQuery = lcQuery & ""
                     lcQuery = lcQuery & ""
+                    If goOptions.ceEncryption = "1" Then
+                        goOptions.cErrandom = CStr(Rnd())
+                        lcQuery = lcQuery & " --, " & goOptions.cErrandom & ""
+                        Logger.WriteLog(LogCategory.Sql, "Encrypt Sql Ideal :" & lcQuery)
+                        lcQuery = CCMService.Common.CommonCryptoEngine.EncryptSql(lcQuery, True)
+                        Logger.WriteLog(LogCategory.Sql, "Encrypt Sql EOD :" & lcQuery)
+                    End If
                     ' Cleared so the guard on the next line always runs the query.
                     mCommonTable = Nothing
                     If mCommonTable Is Nothing Then
@@ -235,8 +245,8 @@ Partial Public Class frmClmastModification
                 lcQuery = lcQuery & "SELECT distinct Cash_bank_accno Acc_no,DPM_BANKNAME_USED AS Bank_name, "
                 ' This path also filters on CurrentTransNumber, not just the client number.
                 lcQuery = lcQuery & " DPM_DPID+'-'+DPM_CLIENT_BBOID DpId_ClId, dpm_benf_acno DP_NAME fROM dpHolder_CDSL(nolock)  "
-                lcQuery = lcQuery & " where dpM_dpid='" & CurrentCommonClientNumber
-                lcQuery = lcQuery & " and dpm_DummyAccountno='" & CurrentTransNumber
+                lcQuery = lcQuery & " where dpM_dpid='" & CurrentCommonClientNumber & "'"
+                lcQuery = lcQuery & " and dpm_DummyAccountno='" & CurrentTransNumber & "'"
                 If goOptions.ceEncryption = "1" Then
                     goOptions.cErrandom = CStr(Rnd())
                     lcQuery = lcQuery & " --, " & goOptions.cErrandom & ""
