@@ -44,7 +44,7 @@ Partial Public Class frmClmastModification
                         .Columns(gcdirectoraddress1).FieldName = gcdirectoraddress1
                         .Columns(gcdirectoraddress1).ColumnEdit = repotxtkrauid
                         .Columns(gcdirectoraddress1).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default
-                        .Columns(gcdirectoraddress2).FieldName = gcdirectoraddress2
+                        .Columns(gcdirectoraddress2).Caption = Kradirectoraddress2
                         .Columns(gcdirectoraddress2).Width = 100
                         .Columns(gcdirectoraddress2).FieldName = gcdirectoraddress2
                         .Columns(gcdirectoraddress2).ColumnEdit = repotxtkraeid
