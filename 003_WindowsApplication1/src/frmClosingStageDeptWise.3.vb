@@ -123,7 +123,7 @@ Partial Public Class frmClosingStageDeptWise
         End If
     End Sub
     Private Sub chkRMAccount_CheckedChanged(sender As Object, e As EventArgs)
-        If chkKycSuspended.Checked = True Then
+        If chkRMAccount.Checked = True Then
             txtRMAccount.Enabled = True
         Else
             txtRMAccount.Enabled = False
@@ -138,13 +138,14 @@ Partial Public Class frmClosingStageDeptWise
     End Sub
 
     Private Sub chkClosed_CheckedChanged(sender As Object, e As EventArgs)
-        If chkKycClossed.Checked = True Then
+        If chkClosed.Checked = True Then
             txtClosed.Enabled = True
         Else
             txtClosed.Enabled = False
         End If
     End Sub
     Private Sub frmClosingStageDeptWise_Click() Handles Me.SaveClick
+        Dim output1 As System.IO.StreamWriter = Nothing
         Try
 
 
@@ -154,7 +155,6 @@ Partial Public Class frmClosingStageDeptWise
             Dim currentDate As DateTime = Now
 
             fileName = str + currentDate.ToString("yyyy.MM.dd HH.mm.ss") + ".txt"
-            Dim output1 As New System.IO.StreamWriter(gstrDirectoryName & "\Text\" + fileName, False, System.Text.Encoding.Default)
 
 
             Dim strLine As String = ""
@@ -185,6 +185,7 @@ Partial Public Class frmClosingStageDeptWise
                 Exit Sub
             End If
 
+            output1 = New System.IO.StreamWriter(gstrDirectoryName & "\Text\" + fileName, False, System.Text.Encoding.Default)
             strLine = ctxtClientCode.Text & "|"
             strLine = strLine & "SB"
 
@@ -235,7 +236,8 @@ Partial Public Class frmClosingStageDeptWise
             output1.Close()
 
             If Not cf_ftpUploadFile_Active(gstrDirectoryName, fileName) Then Exit Sub
-            If XtraMessageBox.Show("Do You Want to Pass OnLine Entry??", "NSDL PICKUP", MessageBoxButtons.YesNoCancel) = System.Windows.Forms.DialogResult.Yes Then
+            Dim resOnline As DialogResult = XtraMessageBox.Show("Do You Want to Pass OnLine Entry??", "NSDL PICKUP", MessageBoxButtons.YesNoCancel)
+            If resOnline = System.Windows.Forms.DialogResult.Yes Then
                 Dim Arr As New ArrayList
                 Arr.Add("D" & "|")
                 Arr.Add("|" & fileName)
@@ -251,12 +253,12 @@ Partial Public Class frmClosingStageDeptWise
                     getFormData()
                 End If
             Else
-                Dim Res1 As DialogResult = XtraMessageBox.Show("Do You Want to Pass OnLine Entry??", "NSDL PICKUP", MessageBoxButtons.YesNoCancel)
+                Dim Res1 As DialogResult = resOnline
                 If Res1 = System.Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
 
-                Dim Res2 As DialogResult = XtraMessageBox.Show("Do You Want to Pass OnLine Entry??", "NSDL PICKUP", MessageBoxButtons.YesNoCancel)
+                Dim Res2 As DialogResult = resOnline
                 If Res2 = System.Windows.Forms.DialogResult.Cancel Then
                     OpenFileLocation()
                 End If
@@ -279,6 +281,8 @@ Partial Public Class frmClosingStageDeptWise
             btnSearch.Enabled = False
         Catch ex As Exception
             frmexception(ex, Me)
+        Finally
+            If output1 IsNot Nothing Then output1.Dispose()
         End Try
 
     End Sub
