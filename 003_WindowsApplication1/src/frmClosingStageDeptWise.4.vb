@@ -169,7 +169,6 @@ Partial Public Class frmClosingStageDeptWise
     Private Sub ctxtClientCode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtClientCode.KeyDown
 
         Try
-            Dim ofrmCommonSearch As New frmCommonSearch
             Dim pcCommonSearchArray() As String
             Dim pcSearchFiledsList As String = ""
 
@@ -184,6 +183,7 @@ Partial Public Class frmClosingStageDeptWise
                     Dim strSubQuery As String() = Split(pcSearchFiledsList, CONST_DECREPTSUBSTRING)
                     pcSearchFiledsList = strSubQuery(0) & ""
                 End If
+                Using ofrmCommonSearch As New frmCommonSearch
                 With ofrmCommonSearch
                     strGblSearchValue = ""
                     .pcSearchFormCap = "Client Search"
@@ -202,6 +202,7 @@ Partial Public Class frmClosingStageDeptWise
                     pcCommonSearchArray = Split(ofrmCommonSearch.pcSearchRetString, CGblReseqChar)
                     Me.ctxtClientCode.Text = pcCommonSearchArray(0)
                 End With
+                End Using
             End If
         Catch ex As Exception
             LD_ErrorHandler(ex, Nothing)
@@ -390,6 +391,7 @@ Partial Public Class frmClosingStageDeptWise
                 Me.ctxtClientCode.Text = ofrmCommonBrowse.pcBrowRetString
                 getDeptClosingInfo()
             End If
+            ofrmCommonBrowse.Dispose()
             FlushMemory()
         Catch ex As Exception
             LD_ErrorHandler(ex, Nothing)
