@@ -24,7 +24,7 @@ Partial Public Class frmClosingStageDeptWise
     Private Sub ClientCodeSearch() Handles Me.ClientCodeSearchRequested
         Try
 
-            Dim FrmSearch As New frmCommonSearch
+            Using FrmSearch As New frmCommonSearch
             Dim pcSearch As String()
             Dim pcfilteredSql As String = ""
             pcfilteredSql = mClosingStageDeptWise.getClosingStageDeptWise(pcUsercode, 7, "", getVal(4386), pcType) '1.0.9 adding 1 new parameter
@@ -57,6 +57,7 @@ Partial Public Class frmClosingStageDeptWise
                 Me.ctxtClientCode.Text = pcSearch(0)
                 ClientCodeChanged()
             End With
+            End Using
         Catch ex As Exception
             HandleException(ex, Nothing)
         End Try
