@@ -168,11 +168,11 @@ Partial Public Class frmCmMaster
                     Dim filepath As String
                     fillenv_Proof_master()
 
-                    ' A new record always sends row id 1, even when the grid already holds rows.
-                    ' An update sends the id from the grid's first row.
+                    ' A new record sends one more than the highest row id in the grid.
+                    ' An update sends the id from the first row, as fillenv_Proof_master left it.
                     If grvwCmMasterDetails.Rows.Count <> 0 Then
                         If strTag = LN_Save Then
-                            rowid += 1
+                            rowid = Val(grvwCmMasterDetails.Compute("MAX([" & grvwCmMasterDetails.Columns(0).ColumnName & "])", "").ToString) + 1
                         Else
                             rowid = grvwCmMasterDetails.Rows(0).Item(0)
                         End If
@@ -234,11 +234,9 @@ Partial Public Class frmCmMaster
                         strComments = ""
                     End If
                 ElseIf strCreateOurReturnValue = vbNo Then
-                    strTag = LN_Update
                     objlocal.LD_EnableChange(Me, True)
-                    leDocumenttype.Enabled = False
-                    ' strTag ends empty here, so after No the keys behave as in browse mode.
-                    strTag = ""
+                    If strTag = LN_Update Then leDocumenttype.Enabled = False
+                    ' strTag keeps its mode here, so after No the keys behave as in edit mode.
                 ElseIf strCreateOurReturnValue = vbCancel Then
                     strTag = ""
                     objlocal.LD_EnableChange(Me, False)
@@ -304,13 +302,15 @@ Partial Public Class frmCmMaster
                     Dim Result As DialogResult = .ShowDialog()
                     ' An empty result list means the dialog closed without a selection.
                     If .ResultList.Trim = "" Then Return
-                    ' The first "~" field of the pick becomes the record id, the navigator
-                    ' position and the grid row handle all at once. A reply of "12~..." binds
-                    ' record 12 and moves both controls to position 12.
+                    ' The first "~" field of the pick is the record id. The navigator position
+                    ' and the grid row handle move to the row that holds that id.
                     str = Split(frmCommonSearchobj.pcSearchRetString, "~", , CompareMethod.Text)
                     BindControls(str(0))
-                    dnFillDisplay.Position = str(0)
-                    grvwCmMaster.FocusedRowHandle = str(0)
+                    Dim rowIndex As Integer = FindRowIndex(str(0))
+                    If rowIndex >= 0 Then
+                        dnFillDisplay.Position = rowIndex
+                        grvwCmMaster.FocusedRowHandle = rowIndex
+                    End If
                 End With
             Else
                 XtraMessageBox.Show("Document CODE is to be entered", ME_Caption & Me.Text, MessageBoxButtons.OK)
@@ -319,5 +319,12 @@ Partial Public Class frmCmMaster
             CatchException(ex, Me)
         End Try
     End Sub
+
+    Private Function FindRowIndex(ByVal id As String) As Integer
+        For i As Integer = 0 To grvwCmMasterDetails.Rows.Count - 1
+            If grvwCmMasterDetails.Rows(i).Item(0).ToString().Trim() = id.Trim() Then Return i
+        Next
+        Return -1
+    End Function
 
 End Class

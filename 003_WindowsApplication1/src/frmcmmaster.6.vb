@@ -418,7 +418,7 @@ Partial Public Class frmCmMaster
                 GetNewDocumentid()
                 If moGridSet.Rows.Count <> 0 Then
                     If mCucat = "I" Then
-                        lnValue = lnValue + 1
+                        lnValue = Val(moGridSet.Rows(0)(0).ToString) + 1
                     Else
                         lnValue = moGridSet.Rows(0)(0)
                     End If
@@ -480,10 +480,8 @@ Partial Public Class frmCmMaster
                 End If
 
             ElseIf lcMessage = vbNo Then
-                mCucat = "U"
                 moLdcommFunc.LD_EnableChange(Me, True)
-                leDocumenttype.Enabled = False
-                mCucat = ""
+                If mCucat = "U" Then leDocumenttype.Enabled = False
 
             ElseIf lcMessage = vbCancel Then
                 ' Cancel drops the edit, reloads the data and shows the first record, or clears
@@ -781,8 +779,8 @@ Partial Public Class frmCmMaster
                     Help.ShowHelp(Me, Application.StartupPath & "\ZENSATRO.chm", HelpNavigator.TopicId, "2323")
                 End If
 
-            ElseIf e.KeyCode = Keys.Space Then
-                ' Space in any of the three fields opens the document type list.
+            ElseIf e.KeyCode = Keys.Space AndAlso sender Is leDocumenttype Then
+                ' Space in the document type field opens its list.
                 leDocumenttype.ShowPopup()
 
             End If
@@ -887,6 +885,8 @@ Partial Public Class frmCmMaster
                     grvwCmMaster.Columns("PDOCFORMAT").Visible = False
                     grvwCmMaster.BestFitColumns()
                     SetGridFeatures(grvwCmMaster)
+                Else
+                    grCMMasterDetails.DataSource = moGridSet.DefaultView
                 End If
             End If
 
@@ -945,6 +945,9 @@ Partial Public Class frmCmMaster
     Private Sub grDocumentDetails_ProcessGridKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grCMMasterDetails.ProcessGridKey
         Dim lnRow As Integer
         Try
+            If mCucat = "I" Or mCucat = "U" Then
+                Exit Sub
+            End If
             lnRow = grvwCmMaster.GetFocusedDataSourceRowIndex()
             If (lnRow < 0) Then
                 Exit Sub
@@ -952,18 +955,20 @@ Partial Public Class frmCmMaster
             ' Arrow down to get next row
             '
             If e.KeyCode = Keys.Down Then
-                ' Runs before the grid moves its focus, so the neighbouring row is shown. The
-                ' first/last checks keep lnRow plus or minus 1 inside moGridSet.
+                ' Runs before the grid moves its focus, so the neighbouring visible row is shown.
+                ' The first/last checks keep the row handle plus or minus 1 inside the view.
                 If grvwCmMaster.IsLastRow = False Then
-                    DisplayRecords(moGridSet.Rows(lnRow + 1)(0))
-                    dnFillDisplay.Position = lnRow + 1
+                    lnRow = grvwCmMaster.GetDataSourceRowIndex(grvwCmMaster.FocusedRowHandle + 1)
+                    DisplayRecords(moGridSet.Rows(lnRow)(0))
+                    dnFillDisplay.Position = lnRow
                 End If
                 ' Arrow Up to get previous row
                 '
             ElseIf e.KeyCode = Keys.Up Then
                 If grvwCmMaster.IsFirstRow = False Then
-                    DisplayRecords(moGridSet.Rows(lnRow - 1)(0))
-                    dnFillDisplay.Position = lnRow - 1
+                    lnRow = grvwCmMaster.GetDataSourceRowIndex(grvwCmMaster.FocusedRowHandle - 1)
+                    DisplayRecords(moGridSet.Rows(lnRow)(0))
+                    dnFillDisplay.Position = lnRow
                 End If
             End If
         Catch ex As Exception
@@ -1110,10 +1115,10 @@ Partial Public Class frmCmMaster
                             Try
                                 ' Tries "acrobat", then "AcroRd32", and falls back to the built-in
                                 ' PDF viewer form if neither can be started.
-                                System.Diagnostics.Process.Start("acrobat", lcfilepath)
+                                System.Diagnostics.Process.Start("acrobat", """" & lcfilepath & """")
                             Catch ex As Exception
                                 Try
-                                    System.Diagnostics.Process.Start("AcroRd32", lcfilepath)
+                                    System.Diagnostics.Process.Start("AcroRd32", """" & lcfilepath & """")
                                 Catch ex3 As Exception
                                     Dim ms As New MemoryStream(File.ReadAllBytes(lcfilepath))
                                     With FrmViewPDF
@@ -1200,7 +1205,7 @@ Partial Public Class frmCmMaster
                     Dim SourceFile As String = myfilepath
                     Dim DestinationFile As String = frmMenu.Cmdlg.FileName
 
-                    System.IO.File.Copy(SourceFile, DestinationFile, True)
+                    If Path.GetFullPath(DestinationFile) <> Path.GetFullPath(SourceFile) Then System.IO.File.Copy(SourceFile, DestinationFile, True)
                 End If
 
             End If
