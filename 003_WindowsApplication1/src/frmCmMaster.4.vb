@@ -194,7 +194,7 @@ Partial Public Class frmCmMaster
                     Case "teStatus"
                         Help.ShowHelp(Me, Application.StartupPath & strLD_FilePaths(enumHelpFile.WBS).ToString(), HelpNavigator.TopicId, enumHelp.DocMasterHelp.Status)
                 End Select
-            ElseIf e.KeyCode = Keys.Space Then
+            ElseIf e.KeyCode = Keys.Space AndAlso sender Is leDocumenttype Then
 
                 leDocumenttype.ShowPopup()
 
@@ -283,9 +283,18 @@ Partial Public Class frmCmMaster
             If (row1 < 0) Then
                 Exit Sub
             End If
-            ld_display(dtMaster.Rows(row1)(0))
+            Dim drGrid As DataRow = grvwCmMaster.GetFocusedDataRow()
+            If drGrid Is Nothing Then
+                Exit Sub
+            End If
+            ld_display(drGrid(0))
             ' Keeps the navigator position in step with the row chosen in the grid.
-            dnFillDisplay.Position = row1
+            For i As Integer = 0 To dtMaster.Rows.Count - 1
+                If dtMaster.Rows(i)(0).ToString() = drGrid(0).ToString() Then
+                    dnFillDisplay.Position = i
+                    Exit For
+                End If
+            Next
         Catch ex As Exception
             LD_LogError(ex, Me)
         End Try
