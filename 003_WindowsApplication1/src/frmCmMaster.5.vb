@@ -68,15 +68,17 @@ Partial Public Class frmCmMaster
 
             If (e.KeyCode = Keys.Down) Then
                 If Not (grvwCmMaster.IsLastRow) Then
-                    ' Loads the row the Down key moves to; the IsLastRow check keeps Row + 1
-                    ' within dtMaster, and IsFirstRow does the same for Row - 1 below.
-                    Call FillWorkflowgrid(dtMaster.Rows(Row + 1)(0))
-                    dnFillDisplay.Position = Row + 1
+                    ' Loads the row the Down key moves to; the IsLastRow check keeps the next row
+                    ' handle within the view, and IsFirstRow does the same for the previous one below.
+                    Row = grvwCmMaster.GetDataSourceRowIndex(grvwCmMaster.FocusedRowHandle + 1)
+                    Call FillWorkflowgrid(dtMaster.Rows(Row)(0))
+                    dnFillDisplay.Position = Row
                 End If
             ElseIf e.KeyCode = Keys.Up Then
                 If Not (grvwCmMaster.IsFirstRow) Then
-                    Call FillWorkflowgrid(dtMaster.Rows(Row - 1)(0))
-                    dnFillDisplay.Position = Row - 1
+                    Row = grvwCmMaster.GetDataSourceRowIndex(grvwCmMaster.FocusedRowHandle - 1)
+                    Call FillWorkflowgrid(dtMaster.Rows(Row)(0))
+                    dnFillDisplay.Position = Row
                 End If
             End If
         Catch ex As Exception
@@ -129,13 +131,13 @@ Partial Public Class frmCmMaster
         If OpenFileDialog1.ShowDialog = DialogResult.OK Then
             btnLoadDoc.Text = OpenFileDialog1.FileName
             CurrentDocument = OpenFileDialog1.SafeFileName
-            ' Matches ".PDF" anywhere in the full path, case-insensitively; every other choice is
-            ' loaded as an image.
+            ' Matches ".PDF" anywhere in the full path, case-insensitively; image files are
+            ' loaded as an image and other choices are not previewed.
             If UCase(OpenFileDialog1.FileName).IndexOf(".PDF") > 0 Then
                 PDf.Dock = DockStyle.Fill
                 pcCtrl.Controls.Add(PDf)
                 PDf.LoadDocument(OpenFileDialog1.FileName)
-            Else
+            ElseIf Array.IndexOf(New String() {".JPEG", ".JPG", ".BMP"}, UCase(Path.GetExtension(OpenFileDialog1.FileName))) >= 0 Then
                 pc.Dock = DockStyle.Fill
                 ' Image.FromFile keeps the source file locked until the image is disposed.
                 pc.Image = Image.FromFile(OpenFileDialog1.FileName)
@@ -201,10 +203,10 @@ Partial Public Class frmCmMaster
                             ' Viewers are tried in turn: Acrobat Reader, then Foxit at its fixed
                             ' install path, then the built-in viewer; Process.Start throws when
                             ' the program cannot be started, which moves to the next one.
-                            Process.Start("AcroRd32.exe", TempDoc)
+                            Process.Start("AcroRd32.exe", """" & TempDoc & """")
                         Catch ex As Exception
                             Try
-                                Dim P As Process = Process.Start("C:\Program Files (x86)\Foxit Software\Foxit Reader\FoxitReader.exe", TempDoc)
+                                Dim P As Process = Process.Start("C:\Program Files (x86)\Foxit Software\Foxit Reader\FoxitReader.exe", """" & TempDoc & """")
                             Catch ex2 As Exception
                                 ' Reading the bytes into memory closes the temp file, so the next
                                 ' double-click can delete and rewrite it while this viewer is
@@ -274,17 +276,16 @@ Partial Public Class frmCmMaster
                     .Cmdlg.FileName = sFichierNom
                     .Cmdlg.CheckFileExists = False
                     .Cmdlg.CheckPathExists = True
-                    .Cmdlg.ShowDialog()
+                    If .Cmdlg.ShowDialog() <> DialogResult.OK Then Exit Sub
                 End With
-                ' Only the chosen file name is checked after the dialog; an empty name ends
-                ' without copying.
+                ' After the dialog is accepted, an empty name ends without copying.
                 If frmMenu.Cmdlg.FileName = "" Then
                     Exit Sub
                 Else
                     srcpath = pdfDownloadname
                     DownLoadFileName = frmMenu.Cmdlg.FileName
                     ' The third argument overwrites an existing file at the chosen location.
-                    File.Copy(srcpath, DownLoadFileName, True)
+                    If Path.GetFullPath(DownLoadFileName) <> Path.GetFullPath(srcpath) Then File.Copy(srcpath, DownLoadFileName, True)
                 End If
             End If
         End If
