@@ -223,7 +223,7 @@ Public Class frmCmProofMaster
             moLdcommFunc.LD_ClearControls(Me)
             Me.mCucat = "I"
             leDocumentDate.Text = "OTHER"
-            leDocumentDate.EditValue = 0
+            leDocumentDate.EditValue = "O"
             moLdcommFunc.LD_EnableChange(Me, True)
             moLDToolBar.LD_EnableDisableToolBar(Me.brMainMenu, "New")
 
@@ -331,9 +331,16 @@ Public Class frmCmProofMaster
                 ' The record is reloaded from the database so the fields show what the procedure
                 ' stored.
                 DisplayRecords(ctxtGroupcode.Text.ToString)
-                ' The navigator position is reused as the grid row, since both lists are ordered
-                ' by code.
-                Me.grvwDocumentProofMaster.FocusedRowHandle = dnFillDisplay.Position
+                ' The navigator is moved to the saved code, and the grid focuses the same data
+                ' row, since both lists are ordered by code.
+                Dim lnSavedRow As Integer
+                For lnSavedRow = 0 To moGridSet.Rows.Count - 1
+                    If moGridSet.Rows(lnSavedRow).Item(0).ToString.Trim = ctxtGroupcode.Text.Trim Then
+                        Me.dnFillDisplay.Position = lnSavedRow
+                        Exit For
+                    End If
+                Next
+                Me.grvwDocumentProofMaster.FocusedRowHandle = Me.grvwDocumentProofMaster.GetRowHandle(dnFillDisplay.Position)
                 moLDToolBar.LD_EnableDisableToolBar(Me.brMainMenu, "Save")
                 moLdcommFunc.LD_EnableChange(Me, False)
                 Me.dnFillDisplay.Enabled = True
@@ -341,9 +348,9 @@ Public Class frmCmProofMaster
                 ' record again.
                 Me.mCucat = ""
             ElseIf strOption = 7 Then
-                Me.mCucat = "U"
+                If Me.mCucat <> "I" Then Me.mCucat = "U"
                 moLdcommFunc.LD_EnableChange(Me, True)
-                Me.ctxtGroupcode.Enabled = False
+                If Me.mCucat = "U" Then Me.ctxtGroupcode.Enabled = False
             ElseIf strOption = 2 Then
                 Me.mCucat = ""
                 moLdcommFunc.LD_EnableChange(Me, False)
@@ -470,7 +477,7 @@ Public Class frmCmProofMaster
                 ' The tooltip of each bar item is its name.
                 lcItem.hint = lcItem.name
             Next
-            cmbKRAEntity.SelectedIndex = 0
+            If cmbKRAEntity.SelectedIndex < 0 Then cmbKRAEntity.SelectedIndex = 0
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
             CatchOperations(ex, Me)
@@ -599,8 +606,8 @@ Public Class frmCmProofMaster
             lcSql += " decode(cdocdatetype,'D','DOCUMENT','E','EXPIRY','O','OTHER','','OTHER') as ""Doc Date Type"",ckracategory as ""KRA Entity"""
             lcSql += " From tblCmProof tblCmProof"
             lcSql += " Order by tblCmProof.cProofid"
-            ' Call this after FillDNFillDisplay. It only reloads when that query returned rows, so
-            ' on an empty table the grid keeps its previous source. The new table still has the
+            ' Call this after FillDNFillDisplay. It only reloads when that query returned rows; on
+            ' an empty table the grid is bound to that empty result. The new table still has the
             ' code in column 0, so Item(0) lookups elsewhere keep working.
             If moGridSet IsNot Nothing Then
                 If moGridSet.Rows.Count > 0 Then
@@ -610,6 +617,8 @@ Public Class frmCmProofMaster
                     Me.grvwDocumentProofMaster.BestFitColumns()
                     SetGridFeatures(Me.grvwDocumentProofMaster)
 
+                Else
+                    Me.grDocumentProofMasterDetails.DataSource = moGridSet.DefaultView
                 End If
             End If
         Catch ex As Exception
@@ -661,23 +670,28 @@ Public Class frmCmProofMaster
         Dim lcRowPosition As Integer
 
         Try
+            If Me.mCucat = "I" Or Me.mCucat = "U" Then
+                Exit Sub
+            End If
             lcRowPosition = Me.grvwDocumentProofMaster.GetFocusedDataSourceRowIndex()
 
             If lcRowPosition < 0 Then
                 Exit Sub
             End If
             ' This runs on the key press, before the grid moves its focus, so the neighbouring row
-            ' (focused index plus or minus 1) is loaded here. IsLastRow and IsFirstRow keep that
-            ' index inside moGridSet.
+            ' (the visible row after or before the focused one) is loaded here. IsLastRow and
+            ' IsFirstRow keep that index inside moGridSet.
             If e.KeyCode = Keys.Down Then
                 If grvwDocumentProofMaster.IsLastRow = False Then
-                    DisplayRecords(Me.moGridSet.Rows(lcRowPosition + 1).Item(0).ToString)
-                    Me.dnFillDisplay.Position = lcRowPosition + 1
+                    lcRowPosition = grvwDocumentProofMaster.GetDataSourceRowIndex(grvwDocumentProofMaster.FocusedRowHandle + 1)
+                    DisplayRecords(Me.moGridSet.Rows(lcRowPosition).Item(0).ToString)
+                    Me.dnFillDisplay.Position = lcRowPosition
                 End If
             ElseIf e.KeyCode = Keys.Up Then
                 If Not grvwDocumentProofMaster.IsFirstRow Then
-                    DisplayRecords(Me.moGridSet.Rows(lcRowPosition - 1).Item(0).ToString)
-                    Me.dnFillDisplay.Position = lcRowPosition - 1
+                    lcRowPosition = grvwDocumentProofMaster.GetDataSourceRowIndex(grvwDocumentProofMaster.FocusedRowHandle - 1)
+                    DisplayRecords(Me.moGridSet.Rows(lcRowPosition).Item(0).ToString)
+                    Me.dnFillDisplay.Position = lcRowPosition
                 End If
             End If
         Catch ex As Exception
