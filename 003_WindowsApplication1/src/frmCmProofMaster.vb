@@ -108,9 +108,9 @@ Partial Public Class frmCmProofMaster
                 dockbtns.Caption = dockbtns.tag
             Next
             ' Gives the combo a selection so the Substring(0, 1) calls in Save and Delete have a
-            ' character to take. This runs after FilltextBoxes, so it replaces the type just
-            ' loaded.
-            cmbKRAEntity.SelectedIndex = 0
+            ' character to take. This runs after FilltextBoxes, so it only applies when no type
+            ' was loaded.
+            If cmbKRAEntity.SelectedIndex < 0 Then cmbKRAEntity.SelectedIndex = 0
             WaitForm.Instance.ShowModalPanelWithoutCloseButton(Me, False)
 
         Catch ex As Exception
@@ -422,15 +422,22 @@ Partial Public Class frmCmProofMaster
                 FillGrid()
                 ' Reloads the saved record from the database so the fields show what was stored.
                 FilltextBoxes(ctxtGroupcode.Text.ToString)
-                grvwDocumentProofMaster.FocusedRowHandle = dnFillDisplay.Position
+                ' fillDisplay rebound the navigator at row 0, so it is moved to the saved code.
+                For iSaved As Integer = 0 To dtDesc.Rows.Count - 1
+                    If dtDesc.Rows(iSaved)(0).ToString.Trim = ctxtGroupcode.Text.Trim Then
+                        dnFillDisplay.Position = iSaved
+                        Exit For
+                    End If
+                Next
+                grvwDocumentProofMaster.FocusedRowHandle = grvwDocumentProofMaster.GetRowHandle(dnFillDisplay.Position)
                 oToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
                 oCommonfn.LD_EnableChange(Me, False)
                 dnFillDisplay.Enabled = True
                 sScreenMode = ""
             ElseIf sResponse = DialogResult.No Then
-                sScreenMode = ""
+                If sScreenMode <> "A" Then sScreenMode = ""
                 oCommonfn.LD_EnableChange(Me, True)
-                ctxtGroupcode.Enabled = False
+                If sScreenMode <> "A" Then ctxtGroupcode.Enabled = False
             ElseIf sResponse = DialogResult.Cancel Then
                 sScreenMode = ""
                 oCommonfn.LD_EnableChange(Me, False)
@@ -521,7 +528,7 @@ Partial Public Class frmCmProofMaster
             Dim strError As String = ""
             ssql = data.GetDocumentProofMaster(libFrameSecSessionId, 1, "", "", gstrConnectionType)
             ' Depends on fillDisplay having run first. When its query returned no rows, the grid
-            ' is not rebound and keeps its previous data.
+            ' is bound to the empty list.
             If dtDesc IsNot Nothing Then
                 If dtDesc.Rows.Count > 0 Then
                     ' Replaces dtDesc with a fresh table. dnFillDisplay stays bound to the view
@@ -542,6 +549,8 @@ Partial Public Class frmCmProofMaster
                     grvwDocumentProofMaster.OptionsView.ColumnAutoWidth = False
                     grvwDocumentProofMaster.BestFitColumns()
                     SetGridStyle(grvwDocumentProofMaster)
+                Else
+                    grDocumentProofMasterDetails.DataSource = dtDesc.DefaultView
                 End If
             End If
         Catch ex As Exception
@@ -573,7 +582,7 @@ Partial Public Class frmCmProofMaster
             ' it.
             ctxtGroupcode.Text = Trim(dtTempTable.AsEnumerable(0).Item("GroupCode").ToString)
             ctxtGroupDescription.Text = Trim(dtTempTable.AsEnumerable(0).Item("GroupDescription").ToString)
-            leDocumentDate.Text = Trim(dtTempTable.AsEnumerable(0).Item("DocId").ToString)
+            leDocumentDate.EditValue = dtTempTable.AsEnumerable(0).Item("DocId")
 
             ' Option Compare Text makes these cases match regardless of letter case. A value
             ' matching none of them leaves the combo at its previous index.
@@ -702,22 +711,26 @@ Partial Public Class frmCmProofMaster
     End Sub
 
     ''' <summary>
-    ''' Handles Up and Down before the grid moves its focus, so the target is the current data row
-    ''' plus or minus one. IsFirstRow and IsLastRow stop it at the ends.
+    ''' Handles Up and Down before the grid moves its focus, so the target is the visible row
+    ''' above or below the focused one. IsFirstRow and IsLastRow stop it at the ends.
     ''' </summary>
     Private Sub grDocumentProofMasterDetails_ProcessGridKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grDocumentProofMasterDetails.ProcessGridKey
         Try
+            If sScreenMode = "A" Then Exit Sub
             Dim iRow As Integer = grvwDocumentProofMaster.GetFocusedDataSourceRowIndex()
             If iRow < 0 Then Exit Sub
+            Dim iHandle As Integer = grvwDocumentProofMaster.FocusedRowHandle
             If e.KeyCode = Keys.Down Then
                 If Not grvwDocumentProofMaster.IsLastRow Then
-                    FilltextBoxes(dtDesc.Rows(iRow + 1)(0).ToString)
-                    dnFillDisplay.Position = iRow + 1
+                    iRow = grvwDocumentProofMaster.GetDataSourceRowIndex(iHandle + 1)
+                    FilltextBoxes(dtDesc.Rows(iRow)(0).ToString)
+                    dnFillDisplay.Position = iRow
                 End If
             ElseIf e.KeyCode = Keys.Up Then
                 If Not grvwDocumentProofMaster.IsFirstRow Then
-                    FilltextBoxes(dtDesc.Rows(iRow - 1)(0).ToString)
-                    dnFillDisplay.Position = iRow - 1
+                    iRow = grvwDocumentProofMaster.GetDataSourceRowIndex(iHandle - 1)
+                    FilltextBoxes(dtDesc.Rows(iRow)(0).ToString)
+                    dnFillDisplay.Position = iRow
                 End If
             End If
         Catch ex As Exception
