@@ -109,7 +109,7 @@ Partial Public Class frmComRptClmast
 
     Private Sub ShowSearch()
         Try
-            Dim lfrmDDisplay As New frmCommonSearch
+            Using lfrmDDisplay As New frmCommonSearch
             Dim fields As String()
             Dim lintLoc As Integer
             Dim strSearchSQL As String = ""
@@ -210,8 +210,16 @@ Partial Public Class frmComRptClmast
             End With
 
             If InStr(lfrmDDisplay.ResultList, "No Records Found") = 0 Then
-                grVwLdBack.FocusedRowHandle = lintLoc
+                Select Case tabMain.SelectedTabPageIndex
+                    Case 1
+                        grVwCDSL.FocusedRowHandle = lintLoc
+                    Case 2
+                        grVwNSDL.FocusedRowHandle = lintLoc
+                    Case Else
+                        grVwLdBack.FocusedRowHandle = lintLoc
+                End Select
             End If
+            End Using
         Catch ex As Exception
             ProcessError(ex, Me)
         End Try
