@@ -74,7 +74,7 @@ Partial Public Class frmComRptClmast
             If grVwNSDL.RowCount > 0 Then
                 For intIndex = 0 To grVwNSDL.RowCount - 1
                     If grVwNSDL.GetRowCellValue(intIndex, ColCheck_nsdl).ToString() = "True" Then
-                        If UCase(grVwNSDL.GetRowCellValue(intIndex, ColClientCodeN).ToString()) & "-" & grVwNSDL.GetRowCellValue(intIndex, ColTrmName).ToString().Trim() = leSortOrder.GetColumnValue("Trm_Name").ToString().Trim() Then
+                        If UCase(grVwNSDL.GetRowCellValue(intIndex, ColClientCodeN).ToString().Trim) & "-" & grVwNSDL.GetRowCellValue(intIndex, ColTrmName).ToString().Trim() = leSortOrder.GetColumnValue("Trm_Name").ToString().Trim() Then
                             intNSDL = 1
                         End If
                     End If
@@ -97,7 +97,7 @@ Partial Public Class frmComRptClmast
                         ' A code that InStr already finds in the list is not appended again, so a
                         ' client ticked in several grids is added once. Quotes are doubled and
                         ' items are joined with "','", e.g. A1 and B'2 give A1','B''2.
-                        If InStr(strMasterAccList, Replace(UCase(grVwLdBack.GetRowCellValue(intIndex, ColClientCode).ToString()), "'", "''")) = 0 Then
+                        If InStr("','" & strMasterAccList & "','", "','" & Replace(UCase(grVwLdBack.GetRowCellValue(intIndex, ColClientCode).ToString()), "'", "''") & "','") = 0 Then
                             strMasterAccList = strMasterAccList & IIf(Trim(strMasterAccList) = "", "", "','") & Replace(UCase(UCase(grVwLdBack.GetRowCellValue(intIndex, ColClientCode).ToString())), "'", "''")
                             strMasterAccListBreak = strMasterAccListBreak & IIf(Trim(strMasterAccListBreak) = "", "", "','") & Replace(UCase(UCase(grVwLdBack.GetRowCellValue(intIndex, ColClientCode).ToString())), "'", "''")
 
@@ -122,7 +122,7 @@ Partial Public Class frmComRptClmast
             'CDSL--
             For intIndex = 0 To grVwCDSL.RowCount - 1
                 If grVwCDSL.GetRowCellValue(intIndex, ColCheck_cdsl).ToString() = "True" Then
-                    If InStr(strMasterAccList, Replace(UCase(grVwCDSL.GetRowCellValue(intIndex, ColClientCodeC).ToString()), "'", "''")) = 0 Then
+                    If InStr("','" & strMasterAccList & "','", "','" & Replace(UCase(grVwCDSL.GetRowCellValue(intIndex, ColClientCodeC).ToString()), "'", "''") & "','") = 0 Then
                         strMasterAccList = strMasterAccList & IIf(Trim(strMasterAccList) = "", "", "','") & Replace(UCase(UCase(grVwCDSL.GetRowCellValue(intIndex, ColClientCodeC).ToString())), "'", "''")
                         strMasterAccListBreak = strMasterAccListBreak & IIf(Trim(strMasterAccListBreak) = "", "", "','") & Replace(UCase(UCase(grVwCDSL.GetRowCellValue(intIndex, ColClientCodeC).ToString())), "'", "''")
 
@@ -139,7 +139,7 @@ Partial Public Class frmComRptClmast
             'NSDL--
             For intIndex = 0 To grVwNSDL.RowCount - 1
                 If grVwNSDL.GetRowCellValue(intIndex, ColCheck_nsdl).ToString() = "True" Then
-                    If InStr(strMasterAccList, Replace(UCase(grVwNSDL.GetRowCellValue(intIndex, ColClientCodeN).ToString()), "'", "''")) = 0 Then
+                    If InStr("','" & strMasterAccList & "','", "','" & Replace(UCase(grVwNSDL.GetRowCellValue(intIndex, ColClientCodeN).ToString()), "'", "''") & "','") = 0 Then
                         strMasterAccList = strMasterAccList & IIf(Trim(strMasterAccList) = "", "", "','") & Replace(UCase(UCase(grVwNSDL.GetRowCellValue(intIndex, ColClientCodeN).ToString())), "'", "''")
                         strMasterAccListBreak = strMasterAccListBreak & IIf(Trim(strMasterAccListBreak) = "", "", "','") & Replace(UCase(UCase(grVwNSDL.GetRowCellValue(intIndex, ColClientCodeN).ToString())), "'", "''")
 
