@@ -47,10 +47,12 @@ Partial Public Class frmComRptClmast
 
             ' The preview is modal, so the wait form stays up until the preview window is closed.
             rptObj.ShowPreviewDialog()
+            rptObj.Dispose()
 
             WaitForm.Instance("generating report, Please wait...", Nothing) = False
 
         Catch ex As Exception
+            WaitForm.Instance("generating report, Please wait...", Nothing) = False
             ClsMain.WriteInErrorLogFile(ex, Me)
         End Try
     End Sub
@@ -97,7 +99,7 @@ Partial Public Class frmComRptClmast
             Dim posrow As Integer
 
             For posrow = 0 To crmrow
-                Dim posr12 As String = grVwLdBack.GetRowCellValue(posrow, "XL_CPAN")
+                Dim posr12 As String = Convert.ToString(grVwLdBack.GetRowCellValue(posrow, "XL_CPAN"))
                 Dim posr1 As String() = posr12.Split(" ")
                 Dim rowaddress As String = String.Empty
                 For Each addressrow1 As String In posr1
@@ -124,7 +126,7 @@ Partial Public Class frmComRptClmast
             Dim posrowd As Integer
 
             For posrowd = 0 To crmrowd
-                Dim posr12d As String = grVwCDSL.GetRowCellValue(posrowd, "XC_CPAN")
+                Dim posr12d As String = Convert.ToString(grVwCDSL.GetRowCellValue(posrowd, "XC_CPAN"))
                 Dim posr1d As String() = posr12d.Split(" ")
                 Dim rowaddressd As String = String.Empty
                 For Each addressrow1d As String In posr1d
@@ -144,7 +146,7 @@ Partial Public Class frmComRptClmast
 
             Dim crmrownsdl As Integer = grVwNSDL.RowCount - 1
             For posrownsdl As Integer = 0 To crmrownsdl
-                Dim posrw12n As String = grVwNSDL.GetRowCellValue(posrownsdl, "XD_CPAN")
+                Dim posrw12n As String = Convert.ToString(grVwNSDL.GetRowCellValue(posrownsdl, "XD_CPAN"))
                 Dim posrwn1 As String() = posrw12n.Split(" ")
                 Dim rowaddressn As String = String.Empty
                 For Each addressrow1n As String In posrwn1
