@@ -222,7 +222,7 @@ Public Class frmComRptClmast
     End Sub
     Private Sub frmSearch()
         Try
-            Dim objSearch As New frmCommonSearch
+            Using objSearch As New frmCommonSearch
             Dim lcsql As String = ""
             lcsql += " Select tblColumns.cControlcaption as ""Search Column"" from tblColumns where upper(tblColumns.cOperator)=" & "'" & "ZENSATRO" & "'" & " and cColumnname <> ' '  "
             Dim larrResults() As String, lnresultPos As Integer
@@ -235,7 +235,7 @@ Public Class frmComRptClmast
                         Exit Sub
                     End If
                     If grVwLdBack.SortedColumns.Count > 0 Then
-                        If grVwLdBack.SortedColumns(0).FieldName = "Select" Then
+                        If grVwLdBack.SortedColumns(0).FieldName = "NLDSELECT" Then
                             DevExpress.XtraEditors.XtraMessageBox.Show("Filter Condition For Selected Columns are used.. Search Option is not available", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
                             grVwLdBack.Focus()
                             Exit Sub
@@ -253,8 +253,8 @@ Public Class frmComRptClmast
                         grVwCDSL.Focus()
                         Exit Sub
                     End If
-                    If grVwLdBack.SortedColumns.Count > 0 Then
-                        If grVwLdBack.SortedColumns(0).FieldName = "Select" Then
+                    If grVwCDSL.SortedColumns.Count > 0 Then
+                        If grVwCDSL.SortedColumns(0).FieldName = "NCDSLSELECT" Then
                             DevExpress.XtraEditors.XtraMessageBox.Show("Filter Condition For Selected Columns are used.. Search Option is not available", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
                             grVwCDSL.Focus()
                             Exit Sub
@@ -270,8 +270,8 @@ Public Class frmComRptClmast
                         grVwNSDL.Focus()
                         Exit Sub
                     End If
-                    If grVwLdBack.SortedColumns.Count > 0 Then
-                        If grVwLdBack.SortedColumns(0).FieldName = "Select" Then
+                    If grVwNSDL.SortedColumns.Count > 0 Then
+                        If grVwNSDL.SortedColumns(0).FieldName = "NNSDLSELECT" Then
                             DevExpress.XtraEditors.XtraMessageBox.Show("Filter Condition For Selected Columns are used.. Search Option is not available", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
                             grVwNSDL.Focus()
                             Exit Sub
@@ -299,8 +299,16 @@ Public Class frmComRptClmast
             ' A single result carries no "¥" separator; only then does the focus move to the
             ' returned position.
             If InStr(objSearch.ResultList, "¥") = 0 Then
-                grVwLdBack.FocusedRowHandle = lnresultPos 'This Line of Code assigns the Searched position to the grid row.
+                Select Case tabMain.SelectedTabPageIndex
+                    Case 0
+                        grVwLdBack.FocusedRowHandle = lnresultPos 'This Line of Code assigns the Searched position to the grid row.
+                    Case 1
+                        grVwCDSL.FocusedRowHandle = lnresultPos
+                    Case 2
+                        grVwNSDL.FocusedRowHandle = lnresultPos
+                End Select
             End If
+            End Using
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
@@ -347,7 +355,7 @@ Public Class frmComRptClmast
     Private Sub frmRefresh()
         Dim lnclmast As Integer = 0, lnClientBackOffice As Integer = 0, lnClientAccounts As Integer = 0
         Dim lnclbank As Integer = 0, lnClientDeposit As Integer = 0, lnclientSIP As Integer = 0
-        Dim lcFromClause As String = "", lcWhereClause As String = "", lcSelectClause As String = "", lcGridField As String = ""
+        Dim lcFromClause As String = "TBLCLMAST", lcWhereClause As String = "", lcSelectClause As String = "", lcGridField As String = ""
         Dim lcWholeCaption As String = "", lcColumnLen As String = "", lcSelectColumnStr As String = ""
         Dim lcErrmsg As String = "", lcsql As String = ""
         ' Cleared at the start so that a failed or empty refresh leaves no earlier result on
@@ -410,12 +418,13 @@ Public Class frmComRptClmast
             For lncnt As Integer = 0 To grVwLdBack.RowCount - 1
                 If CType(grVwLdBack.GetRowCellValue(lncnt, "NLDSELECT"), String).ToString() = "1" Then
                     ' A table enters the FROM list and the join list once, however many of its
-                    ' columns are ticked. InStr here ignores case under Option Compare Text.
-                    If InStr(lcFromClause, UCase(CType(grVwLdBack.GetRowCellValue(lncnt, "CLDTABLENAME"), String).ToString())) = 0 Then
+                    ' columns are ticked, and TBLCLMAST, which the list starts with, never enters
+                    ' again. InStr here ignores case under Option Compare Text.
+                    If InStr("," & lcFromClause & ",", "," & UCase(CType(grVwLdBack.GetRowCellValue(lncnt, "CLDTABLENAME"), String).ToString()) & ",") = 0 Then
                         lcFromClause = lcFromClause & IIf(Trim(lcFromClause) = "", "", ",") & UCase((UCase(CType(grVwLdBack.GetRowCellValue(lncnt, "CLDTABLENAME"), String).ToString())))
                         ' Every added table is inner-joined to TBLCLMAST on nCommonClientNumber,
                         ' so only clients present in all chosen tables appear. For example,
-                        ' ticking columns from tables A and B gives FROM "A,B" and
+                        ' ticking columns from tables A and B gives FROM "TBLCLMAST,A,B" and
                         ' "TBLCLMAST.nCommonclientnumber = A.nCommonClientNumber and
                         ' TBLCLMAST.nCommonclientnumber = B.nCommonClientNumber".
                         lcWhereClause = lcWhereClause & IIf(Trim(lcWhereClause) = "", "", " and ") & "TBLCLMAST.nCommonclientnumber = " & UCase(UCase(CType(grVwLdBack.GetRowCellValue(lncnt, "CLDTABLENAME"), String).ToString())) & ".nCommonClientNumber"
@@ -430,7 +439,7 @@ Public Class frmComRptClmast
             Next
             For lncnt As Integer = 0 To grVwCDSL.RowCount - 1
                 If CType(grVwCDSL.GetRowCellValue(lncnt, "NCDSLSELECT"), String).ToString() = "1" Then
-                    If InStr(lcFromClause, UCase(CType(grVwCDSL.GetRowCellValue(lncnt, "CCDSLTABLENAME"), String).ToString())) = 0 Then
+                    If InStr("," & lcFromClause & ",", "," & UCase(CType(grVwCDSL.GetRowCellValue(lncnt, "CCDSLTABLENAME"), String).ToString()) & ",") = 0 Then
                         lcFromClause = lcFromClause & IIf(Trim(lcFromClause) = "", "", ",") & UCase((CType(grVwCDSL.GetRowCellValue(lncnt, "CCDSLTABLENAME"), String).ToString()))
                         lcWhereClause = lcWhereClause & IIf(Trim(lcWhereClause) = "", "", " and ") & "TBLCLMAST.nCommonclientnumber = " & UCase(CType(grVwCDSL.GetRowCellValue(lncnt, "CCDSLTABLENAME"), String).ToString()) & ".nCommonclientnumber"
                     End If
@@ -441,7 +450,7 @@ Public Class frmComRptClmast
             Next
             For lncnt As Integer = 0 To grVwNSDL.RowCount - 1
                 If CType(grVwNSDL.GetRowCellValue(lncnt, "NNSDLSELECT"), String).ToString() = "1" Then
-                    If InStr(lcFromClause, UCase(CType(grVwNSDL.GetRowCellValue(lncnt, "CNSDLTABLENAME"), String).ToString())) = 0 Then
+                    If InStr("," & lcFromClause & ",", "," & UCase(CType(grVwNSDL.GetRowCellValue(lncnt, "CNSDLTABLENAME"), String).ToString()) & ",") = 0 Then
                         lcFromClause = lcFromClause & IIf(Trim(lcFromClause) = "", "", ",") & UCase((CType(grVwNSDL.GetRowCellValue(lncnt, "CNSDLTABLENAME"), String).ToString()))
                         lcWhereClause = lcWhereClause & IIf(Trim(lcWhereClause) = "", "", " and ") & "TBLCLMAST.nCommonclientnumber = " & UCase(CType(grVwNSDL.GetRowCellValue(lncnt, "CNSDLTABLENAME"), String).ToString()) & ".nCommonclientnumber"
                     End If
@@ -452,12 +461,12 @@ Public Class frmComRptClmast
             Next
 
             ' Client Code and Client Name always lead; the fixed widths set below depend on that.
-            lcsql = " Select tblClmast.cClientCode as ""Client Code"", tblClmast.cClientName as ""Client Name"", " & lcSelectColumnStr & " from tblclmast," & lcFromClause & " Where " & lcWhereClause
+            lcsql = " Select tblClmast.cClientCode as ""Client Code"", tblClmast.cClientName as ""Client Name"", " & lcSelectColumnStr & " from " & lcFromClause & " Where " & lcWhereClause & IIf(Trim(lcWhereClause) = "", "", " and ")
             ' The dates go in as the editors' display text and are parsed as dd/mm/yyyy, so the
             ' editors must show day, month and year in that order. Both bounds are inclusive. If
             ' dAccountopendon carries a time of day, rows later than midnight on the To date fall
             ' outside the range.
-            lcsql = lcsql & " and tblclmast.dAccountopendon >= " & " to_date('" & ddpFrom.Text & "' , 'dd/mm/yyyy')  " & " and tblclmast.dAccountopendon <= " & " to_date('" & ddpTo.Text & "'  , 'dd/mm/yyyy') "
+            lcsql = lcsql & " tblclmast.dAccountopendon >= " & " to_date('" & ddpFrom.Text & "' , 'dd/mm/yyyy')  " & " and tblclmast.dAccountopendon <= " & " to_date('" & ddpTo.Text & "'  , 'dd/mm/yyyy') "
             Dim llClientStat As Boolean = False
             ' The sort value is the TABLE.COLUMN text from the lookup, used as is.
             lcsql = lcsql & " Order by " & Trim(leSortOrder.EditValue)
@@ -541,6 +550,7 @@ Public Class frmComRptClmast
             mflux.ntxtReportRepNo.Text = 4
             mflux.ntxtPageRepNo.Text = 4
             mflux.ShowPreviewDialog()
+            mflux.Dispose()
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
             CatchOperations(ex, Me)
@@ -577,7 +587,7 @@ Public Class frmComRptClmast
     ''' Fills each list's caption column with a short header. A one-word caption is kept whole;
     ''' otherwise each word is cut to its first three characters. Every word gets a trailing space,
     ''' so "Client Bank Name" becomes "Cli Ban Nam " and "Pincode" becomes "Pincode "; ColumnAlias
-    ''' trims the end. A null caption throws, and the catch then skips every later row and grid.
+    ''' trims the end. A null caption is taken as empty.
     ''' </summary>
     Private Sub formatcaption()
         Dim lcstr As String
@@ -591,7 +601,7 @@ Public Class frmComRptClmast
         Dim strvalue2 As String
         Try
             For lnRow As Integer = 0 To grVwLdBack.RowCount - 1
-                lcstr = grVwLdBack.GetRowCellValue(lnRow, "CLDCONTROLCAPTION")
+                lcstr = Convert.ToString(grVwLdBack.GetRowCellValue(lnRow, "CLDCONTROLCAPTION"))
                 strArr = lcstr.Split(" ")
                 strvalue = String.Empty
                 For Each s As String In strArr
@@ -609,7 +619,7 @@ Public Class frmComRptClmast
                 grVwLdBack.SetRowCellValue(lnRow, "CLDCAPTION", strvalue)
             Next
             For lnRow As Integer = 0 To grVwCDSL.RowCount - 1
-                lcstr1 = grVwCDSL.GetRowCellValue(lnRow, "CCDSLCONTROLCAPTION")
+                lcstr1 = Convert.ToString(grVwCDSL.GetRowCellValue(lnRow, "CCDSLCONTROLCAPTION"))
                 strArr1 = lcstr1.Split(" ")
                 strvalue1 = String.Empty
                 For Each s As String In strArr1
@@ -627,7 +637,7 @@ Public Class frmComRptClmast
                 grVwCDSL.SetRowCellValue(lnRow, "CCDSLCAPTION", strvalue1)
             Next
             For lnRow As Integer = 0 To grVwNSDL.RowCount - 1
-                lcstr2 = grVwNSDL.GetRowCellValue(lnRow, "CNSDLCONTROLCAPTION")
+                lcstr2 = Convert.ToString(grVwNSDL.GetRowCellValue(lnRow, "CNSDLCONTROLCAPTION"))
                 strArr2 = lcstr2.Split(" ")
                 strvalue2 = String.Empty
                 For Each s As String In strArr2
