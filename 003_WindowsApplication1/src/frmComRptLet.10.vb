@@ -89,6 +89,7 @@ Partial Public Class frmComRptLet
             End With
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             LogError(ex, Me)
 
         End Try
@@ -149,6 +150,7 @@ Partial Public Class frmComRptLet
                         Exit Do
 
                     End If
+                    If sLine.Length < 2 Then Continue Do
                     If sLine.Substring(0, 2) = "~~" Then
 
                         Exit Do
@@ -278,6 +280,7 @@ Partial Public Class frmComRptLet
                         Exit Do
 
                     End If
+                    If sLineA.Length = 0 Then Continue Do
                     If sLineA.Substring(0, 1) = "~" Then
 
                         Exit Do
@@ -329,6 +332,7 @@ Partial Public Class frmComRptLet
                         Exit Do
 
                     End If
+                    If sLineH.Length = 0 Then Continue Do
                     If sLineH.Substring(0, 1) = "~" Then
 
                         Exit Do
