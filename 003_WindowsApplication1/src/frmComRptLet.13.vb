@@ -117,7 +117,7 @@ Partial Public Class frmComRptLet
     Private Sub frmComRptLet_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             ' Escape alone only re-enables the criteria button. Ctrl+Escape closes the form.
-            If e.KeyCode = Keys.Escape Then
+            If e.KeyCode = Keys.Escape AndAlso Not e.Control Then
                 btncriteria.Enabled = True
             ElseIf e.Control Then
                 If e.KeyValue = Keys.Escape Then
@@ -127,7 +127,7 @@ Partial Public Class frmComRptLet
                     UsrRptComFilter1.pcResultData = ""
                     btnExcel_Click(sender, e)
 
-                ElseIf e.KeyValue = Keys.O Or e.KeyValue = Keys.O + 34 Then
+                ElseIf e.KeyValue = Keys.O Then
 
                     Dim lbOkFocused As Boolean = btnOk.Focus()
                     ' Ctrl+O focuses OK but runs it only when the filter has a result. Ctrl+E
