@@ -67,9 +67,9 @@ Partial Public Class frmComRptLet
             ' The titles set here override the ones Load set for the same index.
             Select Case pnMenuIndex
                 Case 12
-                    Me.Text = ""
+                    Me.Text = "Dispatch Letter"
                 Case 13
-                    Me.Text = ""
+                    Me.Text = "Letter of Confirmation"
                 Case 14
                     Me.Text = "Close Letter Pending"
                 Case 15
