@@ -166,7 +166,7 @@ Partial Public Class frmComRptLet
     End Sub
     Public Sub frmsearch(ByVal cfld As Object)
         Try
-            Dim ssch As New frmCommonSearch
+            Using ssch As New frmCommonSearch
             Dim strsplit() As String
             Dim psth As Integer
             Dim scondc As String = ""
@@ -183,6 +183,7 @@ Partial Public Class frmComRptLet
                 strsplit = .ResultList.Split("¥")
                 psth = .Position
             End With
+            End Using
         Catch ex As Exception
             Call lgSE(ex, Me)
         End Try
