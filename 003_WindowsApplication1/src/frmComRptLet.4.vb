@@ -50,6 +50,7 @@ Partial Public Class frmComRptLet
                 CType(ddpFromdate, DevExpress.XtraEditors.BaseEdit).ErrorIconAlignment = ErrorIconAlignment.BottomRight
                 CType(ddpFromdate, DevExpress.XtraEditors.BaseEdit).ErrorText = lcFromDate.Trim()
                 ddpFromdate.Focus()
+                WaitForm.Instance.Visible = False
                 Me.Cursor = Cursors.Arrow
                 Exit Sub
             End If
@@ -60,6 +61,7 @@ Partial Public Class frmComRptLet
                 CType(ddpTodate, DevExpress.XtraEditors.BaseEdit).ErrorIconAlignment = ErrorIconAlignment.BottomRight
                 CType(ddpTodate, DevExpress.XtraEditors.BaseEdit).ErrorText = lcFromDate.Trim()
                 ddpTodate.Focus()
+                WaitForm.Instance.Visible = False
                 Me.Cursor = Cursors.Arrow
                 Exit Sub
             End If
@@ -83,9 +85,15 @@ Partial Public Class frmComRptLet
                     lo_letter = New clsletter
                     dstResult = lo_letter.EvlaLia_Wellet(M_COMP_TYPE, pnMenuIndex, gCompID, LESendOutput.EditValue, ddpFromdate.Text, ddpTodate.Text, 1, gQueryWhere, gCMPID, gDPID, M_COMPLOGIN_ID, M_COMP_LOGIN, UsrRptComFilter1.pcResultData, M_DPConStr, M_DPConStr, M_OLDDPConStr, conIPNRDPCMP, M_IPCos_PASSWORD(0))
                     ' Nothing from the builder ends the click here, so no print is attempted.
-                    If dstResult Is Nothing Then Exit Sub
-                    If dstResult.Tables(0) Is Nothing Then
+                    If dstResult Is Nothing Then
+                        WaitForm.Instance.Visible = False
+                        Me.Cursor = Cursors.Arrow
+                        Exit Sub
+                    End If
+                    If dstResult.Tables.Count = 0 OrElse dstResult.Tables(0) Is Nothing Then
                         dtResult = Nothing
+                        WaitForm.Instance.Visible = False
+                        Me.Cursor = Cursors.Arrow
                         Exit Sub
                     Else
                         dtResult = dstResult.Tables(0)
@@ -119,9 +127,15 @@ Partial Public Class frmComRptLet
                     ' Indexes 22 and 23 call the same builder with the same arguments. Only 23
                     ' copies the first table into dtResult and exits when that table is Nothing.
                     dstResult = lo_letter.DalvezoPCR_ModifyLet(M_COMP_TYPE, pnMenuIndex, gCompID, LESendOutput.EditValue, ddpFromdate.Text, ddpTodate.Text, 1, gQueryWhere, gCMPID, gDPID, M_COMPLOGIN_ID, M_COMP_LOGIN, UsrRptComFilter1.pcResultData, M_DPConStr, M_DPConStr, M_OLDDPConStr, conIPNRDPCMP, M_IPCos_PASSWORD(0), M_COMP_TYPE)
-                    If dstResult Is Nothing Then Exit Sub
-                    If dstResult.Tables(0) Is Nothing Then
+                    If dstResult Is Nothing Then
+                        WaitForm.Instance.Visible = False
+                        Me.Cursor = Cursors.Arrow
+                        Exit Sub
+                    End If
+                    If dstResult.Tables.Count = 0 OrElse dstResult.Tables(0) Is Nothing Then
                         dtResult = Nothing
+                        WaitForm.Instance.Visible = False
+                        Me.Cursor = Cursors.Arrow
                         Exit Sub
                     Else
                         dtResult = dstResult.Tables(0)
@@ -130,7 +144,11 @@ Partial Public Class frmComRptLet
                 Case 24
                     lo_letter = New clsletter
                     dstResult = lo_letter.Stock_ClmastModifyLet(M_COMP_TYPE, pnMenuIndex, gCompID, LESendOutput.EditValue, ddpFromdate.Text, ddpTodate.Text, 1, gQueryWhere, gCMPID, gDPID, M_COMPLOGIN_ID, M_COMP_LOGIN, UsrRptComFilter1.pcResultData, M_DPConStr, M_DPConStr, M_OLDDPConStr, conIPNRDPCMP, M_IPCos_PASSWORD(0), M_COMP_TYPE)
-                    If dstResult Is Nothing Then Exit Sub
+                    If dstResult Is Nothing Then
+                        WaitForm.Instance.Visible = False
+                        Me.Cursor = Cursors.Arrow
+                        Exit Sub
+                    End If
             End Select
             ' The wait form is hidden before printing so it does not cover the print output.
             WaitForm.Instance.Visible = False
@@ -143,7 +161,7 @@ Partial Public Class frmComRptLet
                     ' These letters return a DataSet. A DataSet with no tables, or whose first
                     ' table has no rows, ends the click without printing.
                     Case 14, 20, 22, 23, 24
-                        If dstResult.Tables.Count = 0 Then
+                        If dstResult Is Nothing OrElse dstResult.Tables.Count = 0 Then
                             Me.Cursor = Cursors.Arrow
                             Exit Sub
                         Else
@@ -156,7 +174,7 @@ Partial Public Class frmComRptLet
                     ' to print. Indexes 12 and 13 match neither case, so they reach Crystal_print
                     ' with no row count check.
                     Case 15, 16, 17, 18, 19, 21
-                        If dtResult.Rows.Count = 0 Then
+                        If dtResult Is Nothing OrElse dtResult.Rows.Count = 0 Then
                             Me.Cursor = Cursors.Arrow
                             Exit Sub
                         End If
@@ -168,6 +186,8 @@ Partial Public Class frmComRptLet
         Catch ex As Exception
             ' Any exception from validation, building or printing is reported through
             ' msSetErrorMessage against this form instead of escaping the click handler.
+            WaitForm.Instance.Visible = False
+            Me.Cursor = Cursors.Arrow
             msSetErrorMessage(ex, Me)
         End Try
     End Sub

@@ -40,6 +40,7 @@ Partial Public Class frmcomrpt
                 Me.ddpFromdate.ErrorIconAlignment = System.Windows.Forms.ErrorIconAlignment.BottomRight
                 Me.ddpFromdate.ErrorText = pcMsg.Trim
                 Me.ddpFromdate.Focus()
+                WaitForm.Instance.RunMessage(clsMessage.Common.Processing) = False
                 Me.Cursor = System.Windows.Forms.Cursors.Arrow
                 Exit Sub
             End If
@@ -53,6 +54,7 @@ Partial Public Class frmcomrpt
                 Me.ddpTodate.ErrorIconAlignment = System.Windows.Forms.ErrorIconAlignment.BottomRight
                 Me.ddpTodate.ErrorText = pcMsg.Trim
                 Me.ddpTodate.Focus()
+                WaitForm.Instance.RunMessage(clsMessage.Common.Processing) = False
                 Me.Cursor = System.Windows.Forms.Cursors.Arrow
                 Exit Sub
             End If
