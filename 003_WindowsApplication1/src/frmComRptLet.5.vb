@@ -170,7 +170,7 @@ Partial Public Class frmComRptLet
 
                 pccFile = gsUploadPath & "\GenLet\"
                 If Dir(pccFile, FileAttribute.Normal) <> "" Then
-                    Kill(pccFile)
+                    Kill(pccFile & "*.*")
                 End If
 
                 ' mdtLet is a field assigned before Start, so the worker reads the fetched data;
