@@ -28,7 +28,7 @@ Partial Public Class frmComRptLet
         Dim dtModLet As New DataTable
         Dim sErr As String = ""
         Dim sQuery As String = ""
-        Dim sLetter As Char
+        Dim sLetter As String = ""
         Dim sModLetConsolidate As String = ""
 
         Try
@@ -84,7 +84,7 @@ Partial Public Class frmComRptLet
                     sQuery = "" : sQuery &= mdlSQLQuery.Siconnect.gs3Letter_Get_Query.Common_Letter_Common
                     ' Doubling single quotes keeps a quote in the client code from ending the SQL
                     ' literal.
-                    sQuery &= "and l.clicod = '" & Trim(dsclData.Rows(iIndex)("Clicod")).Replace("'", "''")
+                    sQuery &= "and l.clicod = '" & Trim(dsclData.Rows(iIndex)("Clicod")).Replace("'", "''") & "'"
 
                     If gsCompCode = "QUARIZA" Then
                         gsTransactionId = Rnd()
