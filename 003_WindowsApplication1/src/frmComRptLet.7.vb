@@ -8,9 +8,8 @@ Partial Public Class frmComRptLet
 
     Private Sub kirimEmail()
         Dim typ As Type = System.Runtime.InteropServices.Marshal.GetTypeFromCLSID(New Guid(ProgId.Outlook))
-        ' Outlook is created before the Try and whatever GlMailMode says, so a machine without
-        ' Outlook fails here and ShowErrorMsg never sees the error.
-        Dim objApp As Outlook.Application = Activator.CreateInstance(typ)
+        ' Outlook is created inside the Try, and only when GlMailMode selects the Outlook branch.
+        Dim objApp As Outlook.Application = Nothing
         Dim zip As New Chilkat.Zip
         Dim path = Application.StartupPath & "\databind.xml"
 
@@ -44,14 +43,17 @@ Partial Public Class frmComRptLet
         Dim ISIEMAILQ As String
         Dim oReadS As System.IO.StreamReader
         Dim readS As String
-        Dim xmlw As Xml.XmlTextWriter
+        Dim xmlw As Xml.XmlTextWriter = Nothing
         Dim fname As String
         Dim x As Integer
-        Dim olMailMessage As System.Net.Mail.MailMessage
-        Dim smtp As System.Net.Mail.SmtpClient
+        Dim olMailMessage As System.Net.Mail.MailMessage = Nothing
+        Dim smtp As System.Net.Mail.SmtpClient = Nothing
         Try
-            outlookNameSpace = objApp.GetNamespace("MAPI")
-            olMail = outlookNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderOutbox)
+            If GlMailMode <> "" Then
+                objApp = Activator.CreateInstance(typ)
+                outlookNameSpace = objApp.GetNamespace("MAPI")
+                olMail = outlookNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderOutbox)
+            End If
 
             pathFiles = Application.StartupPath & "\FILETUNGGU\"
 
@@ -114,7 +116,7 @@ Partial Public Class frmComRptLet
             ' to Catch and leaves the source files in place.
             GCCMSFILE = CCMSFILE
             If Dir(GCCMSFILE, vbNormal) <> "" Then
-                Kill(GCCMSFILE)
+                Kill(GCCMSFILE & "*")
             End If
 
             zip = New Chilkat.Zip
@@ -183,11 +185,6 @@ Partial Public Class frmComRptLet
                             zip.NewZip(NamaFileZip)
                             zip.AppendOneFileOrDir(pathFiles, False)
                             bSuccess2 = zip.WriteZipAndClose
-                            ' The PDF is removed after zipping. A later run finds no PDF for
-                            ' this document and records it in the XML instead of mailing it.
-                            If File.Exists(pathFiles) Then
-                                File.Delete(pathFiles)
-                            End If
 
                             If CLIENTREPORT = "DIROPSII" Then
                                 ISIEMAIL &= ""
@@ -202,9 +199,12 @@ Partial Public Class frmComRptLet
                             If GlMailMode = "" Then
                                 olMailMessage = New System.Net.Mail.MailMessage()
                                 olMailMessage.From = New System.Net.Mail.MailAddress(GlMailFrom)
-                                ' The whole alamat goes in as one address. Only the Outlook
-                                ' branch splits a ";" list.
-                                olMailMessage.To.Add(New System.Net.Mail.MailAddress(alamat))
+                                ' Each address of a ";" list in alamat is added separately.
+                                For Each strdata In alamat.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+                                    If Trim(strdata) <> "" Then
+                                        olMailMessage.To.Add(New System.Net.Mail.MailAddress(Trim(strdata)))
+                                    End If
+                                Next
                                 olMailMessage.Subject = Text
                                 olMailMessage.Body = ISIEMAIL
                                 olMailMessage.IsBodyHtml = True
@@ -218,9 +218,11 @@ Partial Public Class frmComRptLet
                                 smtp.Port = GlSmtpPort
                                 smtp.EnableSsl = GlSmtpSsl
                                 ' Send throws on failure, and Catch then ends the whole run.
-                                ' Later rows stay unsent and the XML is never closed.
+                                ' Later rows stay unsent.
                                 smtp.Send(olMailMessage)
                                 bSuccess2 = True
+                                olMailMessage.Dispose()
+                                smtp.Dispose()
                             Else
                                 olNewMailItem = objApp.CreateItem(Outlook.OlItemType.olMailItem)
 
@@ -261,6 +263,10 @@ Partial Public Class frmComRptLet
                                 ' before Send hands it over.
                                 olNewMailItem.Save()
                                 olNewMailItem.Send()
+                            End If
+                            ' The PDF is removed only after the mail has been handed over.
+                            If File.Exists(pathFiles) Then
+                                File.Delete(pathFiles)
                             End If
                         Else
                             ' The document has an address but no PDF was found, so its
@@ -349,6 +355,16 @@ Partial Public Class frmComRptLet
             End If
         Catch ex As Exception
             ShowErrorMsg(ex, Me)
+        Finally
+            If xmlw IsNot Nothing Then
+                xmlw.Close()
+            End If
+            If olMailMessage IsNot Nothing Then
+                olMailMessage.Dispose()
+            End If
+            If smtp IsNot Nothing Then
+                smtp.Dispose()
+            End If
         End Try
     End Sub
 
