@@ -9,7 +9,7 @@ Partial Public Class frmComRptLet
 
     Private Sub btnEmail_Click()
         Try
-            Dim m_objEmailDisplay As New frmEmailDisplay
+            Using m_objEmailDisplay As New frmEmailDisplay
             m_objEmailDisplay.Text = "Compliance Report Letter"
             m_objEmailDisplay.StartPosition = FormStartPosition.Manual
             ' The dialog is offset a quarter of this form's size, e.g. X 100 and width 800 give X
@@ -27,6 +27,7 @@ Partial Public Class frmComRptLet
             If Dir(strPath, vbDirectory) <> "" Then
                 Dim resultmail As DialogResult = m_objEmailDisplay.ShowDialog()
             End If
+            End Using
 
             btnEmail.Enabled = True
         Catch ex As Exception
