@@ -120,13 +120,13 @@ Partial Public Class frmComRptLet
 
                     '-------------------------nominee code-------------------
                     Dim objExt1 As New FormattingRule
-                    objRptWel.FormattingRuleSheet.Add(objExt)
+                    objRptWel.FormattingRuleSheet.Add(objExt1)
                     With objExt1
                         .DataSource = cmbInmast
                         .DataMember = String_vimaster
                         ' This rule hides the nominee and account labels whenever NOMINEENO is
-                        ' non-zero.
-                        .Condition = "[NOMINEENO]<>0"
+                        ' not above zero.
+                        .Condition = "[NOMINEENO]<=0"
                         .Formatting.Visible = DevExpress.Utils.DefaultBoolean.False
                     End With
                     With objRptWel
@@ -185,6 +185,10 @@ Partial Public Class frmComRptLet
 
                         .lblBank.Text = String_BankName
                         .xlblbankname.Text = String_Text
+                        .lblline1.Text = strAddress1
+                        .lblline2.Text = strAddress2
+                        .lblline3.Text = strAddress3
+                        .lblline4.Text = strAddress4
 
                         .XrRTxtBankName.Text = objRptWel.lblBank.Text + " -"
                     End With
@@ -263,7 +267,7 @@ Partial Public Class frmComRptLet
                         .DataSource = objRptII.DataSource
                         .DataMember = objRptII.DataMember
                         .FieldType = DevExpress.XtraReports.UI.FieldType.String
-                        .Name = String_cNomineeCode
+                        .Name = "cNomineeBankState"
                         'primary bank
                         .Expression = "NewFormat(bank_incenive_code,'000')+' - '+cstatedescript"
                     End With
