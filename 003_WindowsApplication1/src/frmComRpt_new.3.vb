@@ -121,7 +121,7 @@ Partial Public Class frmComRpt_new
     Private Sub frmComRpt_new_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             ' Escape alone is ignored; only Ctrl+Escape reaches Me.Close below.
-            If e.KeyCode = Keys.Escape Then
+            If e.KeyCode = Keys.Escape And Not e.Control Then
             ElseIf e.Control Then
                 If e.KeyValue = Keys.Escape Then
                     Me.Close()
