@@ -16,7 +16,7 @@ Partial Public Class frmComRpt_new
 
 #Region "Refresh"
     Private Sub Refresh()
-        ' The wait form is closed only after the toolbar update below.
+        ' The wait form is closed after the toolbar update below, or before any earlier exit.
         WaitForm.Instance("Fetching data..., Please wait...", Me) = True
         ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Refresh, barbtndtl)
         ' Each case appends to this leading space, so the statement always starts with " ".
@@ -145,12 +145,14 @@ Partial Public Class frmComRpt_new
                 CCMService.Common.Logger.WriteLog(LogCategory.Information, "EncryptedSql " & pcSql)
             End If
             lcTable = ExecSql(pcSql, pcCon, G_pcConProvider, G_pcConParams(0), pcErrMsg, G_pcConDatasource)
-            If pcErrMsg.Substring(0, 2) <> "X" Then
+            If pcErrMsg.Substring(0, 1) <> "X" Then
+                WaitForm.Instance("Fetching data..., Please wait...", Nothing) = False
                 XtraMessageBox.Show(Me, pcErrMsg.Substring(3), "Attention - " & Me.Text, MessageBoxButtons.OK)
                 Cursor = Cursors.Arrow : Exit Sub
             End If
             ' With no rows, the panel is not updated and the toolbar loop below is skipped.
             If lcTable.Rows.Count = 0 Then
+                WaitForm.Instance("Fetching data..., Please wait...", Nothing) = False
                 Dim pdResult As DialogResult = XtraMessageBox.Show(Me, "No data available in database", "Attention - " & Me.Text, MessageBoxButtons.OK)
                 ddpFromdate.Focus()
                 Cursor = Cursors.Arrow : Exit Sub
@@ -183,6 +185,7 @@ Partial Public Class frmComRpt_new
             WaitForm.Instance("Fetching data..., Please wait...", Nothing) = False
             gf_SetRptMenu()
         Catch ex As Exception
+            WaitForm.Instance("Fetching data..., Please wait...", Nothing) = False
             gf_ErrorMsg(ex, Me)
         End Try
     End Sub
