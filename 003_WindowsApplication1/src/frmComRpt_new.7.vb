@@ -34,6 +34,7 @@ Partial Public Class frmComRpt_new
                 ddpFromdate.ErrorText = errpos.Trim
                 ddpFromdate.Focus()
                 Me.Cursor = Cursors.Arrow
+                WaitForm.Instance(1011) = False
                 Exit Sub
 
             End If
@@ -44,6 +45,7 @@ Partial Public Class frmComRpt_new
                 ddpTodate.ErrorText = errpos.Trim
                 ddpTodate.Focus()
                 Me.Cursor = Cursors.Arrow
+                WaitForm.Instance(1011) = False
                 Exit Sub
 
             End If
@@ -162,11 +164,13 @@ Partial Public Class frmComRpt_new
 
                 dsExportData = Nothing
                 Me.Cursor = Cursors.Arrow
+                WaitForm.Instance(1011) = False
                 Exit Sub
             End If
             If dsExportData.Rows.Count <= 0 Then
                 dsExportData = Nothing
                 Me.Cursor = Cursors.Arrow
+                WaitForm.Instance(1011) = False
                 Exit Sub
             End If
             ' Only Crystal Reports output prints from here; other outputs just leave the loaded
@@ -178,6 +182,7 @@ Partial Public Class frmComRpt_new
         Catch ex As Exception
             ' Any exception from validation, loading or printing is passed with this form to
             ' RaiseErrorMaster.
+            WaitForm.Instance(1011) = False
             RaiseErrorMaster(ex, Me)
         End Try
 
