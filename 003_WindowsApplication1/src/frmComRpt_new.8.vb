@@ -72,7 +72,7 @@ Partial Public Class frmComRpt_new
                     fs.Write(Wb, 0, Wb.Length)
                     fs.Close()
                     Dim iSpath As String = EXEpath & "\pcbrpt_logo.gif"
-                    r.Watermark.RestoreFromXml(EXEpath & "\pcbrpt_logo.gif")
+                    r.Watermark.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(Wb))
                     ' The temp file is removed once the watermark has read it, so it exists only
                     ' during this call.
                     If System.IO.File.Exists(iSpath) = True Then
@@ -92,7 +92,7 @@ Partial Public Class frmComRpt_new
 
     Public Sub frmsearch(ByVal cfld)
         Try
-            Dim svSearch As New frmCommonSearch
+            Using svSearch As New frmCommonSearch
             Dim wsearchval As String = ""
             With svSearch
                 .Text = "Material details"
@@ -114,6 +114,7 @@ Partial Public Class frmComRpt_new
                 Dim strPos As Integer
                 strPos = .Position
             End With
+            End Using
         Catch ex As Exception
             logtxtbox(ex, Me)
         End Try
