@@ -198,6 +198,7 @@ Partial Public Class frmCommodityDetMod
             WaitForm.Instance.Splash = False
 
         Catch ex As Exception
+            WaitForm.Instance.Splash = False
             Commonfun.ShowErrorMessage(ex, Me)
         End Try
     End Sub
@@ -228,6 +229,7 @@ Partial Public Class frmCommodityDetMod
                 Dim gridVal As Boolean = grvwldcommoditydet.ValidateEditor()
                 Dim x As ArrayList
 
+                Try
                 For i As Integer = 0 To Me.grvwldcommoditydet.RowCount - 1
                     ' Writing stops at the first row with a blank HIERARCHY_SID. Later rows are
                     ' never sent.
@@ -244,7 +246,9 @@ Partial Public Class frmCommodityDetMod
 
                 Next
                 outfile.WriteLine("")
+                Finally
                 outfile.Close()
+                End Try
                 ' If the upload fails, no mail is sent and the button is not re-enabled.
                 If LDLoadFileToHost(gstrSourceLocation, strPath) = False Then
                     Exit Sub

@@ -162,6 +162,7 @@ Public Class frmCommodityDetMod
             grvwldcommoditydet.OptionsBehavior.Editable = False
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             loEx = ex
             CatchOperations(loEx, Me)
         End Try
@@ -251,6 +252,7 @@ Public Class frmCommodityDetMod
             ' enabled in every case that does not throw.
             btnTransmitInLD.Enabled = True
         Catch ex As Exception
+            If srFile IsNot Nothing Then srFile.Close()
             loEx = ex
             CatchOperations(loEx, Me)
         End Try
@@ -321,6 +323,7 @@ Public Class frmCommodityDetMod
             grvwldcommoditydet.OptionsBehavior.Editable = False
             btnTransmitInLD.Enabled = True
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             loEx = ex
             CatchOperations(loEx, Me)
         End Try
