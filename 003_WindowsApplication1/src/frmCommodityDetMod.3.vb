@@ -125,6 +125,7 @@ Partial Public Class frmCommodityDetMod
             btnTransmitInLD.Enabled = True
 
         Catch ex As Exception
+            WaitForm.Instance.Visible = False
             DisplayError(ex, Me)
         End Try
     End Sub
