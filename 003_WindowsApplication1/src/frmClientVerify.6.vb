@@ -69,7 +69,7 @@ Partial Public Class frmClientVerify
             If dv <> "" Then
                 Dim ReturDr As System.Windows.Forms.DialogResult
 
-                ReturDr = XtraMessageBox.Show("Verification can not be done because client code " & dv.Substring(1) & " are not available in client master ......!!!", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ReturDr = XtraMessageBox.Show("Verification can not be done because client code " & dv.Substring(4).Replace("@#$%", ", ") & " are not available in client master ......!!!", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
 
             End If
