@@ -148,8 +148,7 @@ Partial Public Class frmClientVerify
                     strqry = ""
                     strqry = strqry & " Select AC.AHN_ACID, CL.AHN_XDDT, CL.AHN_CLTNAM  FROM FINACLE.AHBMS_ACCT AC, FINACLE.AHBMS_CLIENT CL "
                     strqry = strqry & " WHERE " & clsAccountNumberCreate.AcctNumCol & "='" & acctno.Replace("'", "''") & "' "
-                    strqry = strqry & " AND CL.AHN_CLTNUM = AC.AHN_SECCLTID  AND AC.AHN_SYSCOD='LF' "
-                    strqry = strqry & " AND CL.AHN_CLTNUM = AC.AHN_SECCLTID  AND AC.AHN_SYSCOD='CF' "
+                    strqry = strqry & " AND CL.AHN_CLTNUM = AC.AHN_SECCLTID  AND AC.AHN_SYSCOD IN ('LF','CF') "
                     If gDatabaseType = "MSSQL" Then
                         sqlkey1 = Rnd()
                         strqry = strqry & "''" & sqlkey1
