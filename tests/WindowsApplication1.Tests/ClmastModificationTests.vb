@@ -243,4 +243,76 @@ Partial Public Class ClmastModificationTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>On a Branch login New and Browse load the contact panel of a client with no KRA row (its mobile number).</summary>
+    <Fact>
+    Public Sub BranchBrowseLoadsTheContactOfAClientWithoutKraDetails()
+        Using host = BranchLoginTests.StartedHost()
+            Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+            Try
+                opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification", branch:=True)
+                SeedClientRequests()
+                ReportsTests.Execute("delete from tblclupdate where ncommonclientnumber = 13001")
+                ReportsTests.Execute("delete from tblclupdaterequest where ncommonclientnumber = 13001")
+                ReportsTests.Execute("insert into tblclientinward (cclientcode, nserialno, cdoctype, cmodtype, cclientstatus) values ('CM13001', 13003, 9, '4', 'I')")
+                Dim screen = opened.Screen
+                OtherMastersTests.Click(screen, "New")
+                OtherMastersTests.Click(screen, "Browse", pick:="13001")
+                Dim contact = screen.GetType().GetField("loUsrcontactDetails").GetValue(screen)
+                Dim mobile = CType(contact.GetType().GetProperty("ctxtMobile", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(contact), DevExpress.XtraEditors.TextEdit)
+                Assert.Equal("9000013001", mobile.Properties.AccessibleDescription)
+            Finally
+                If opened.Screen IsNot Nothing Then
+                    DropClientRequests()
+                    ReportsTests.Execute("delete from tblclientinward where cclientcode = 'CM13001'")
+                End If
+                GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
+                If opened.Screen IsNot Nothing Then
+                    OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "Clear").PerformClick())
+                    OtherMastersTests.Leave(opened)
+                End If
+                If Not host.HasExited Then host.Kill() : host.WaitForExit()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Ticking Margin Trading again puts a fresh Other Details control on its page, docked to fill it, and
+    ''' disposes the one it replaces.</summary>
+    <Fact>
+    Public Sub TickingMarginTradingAgainDocksTheNewOtherDetailsAndDisposesTheOld()
+        Dim opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification")
+        Try
+            Dim screen = opened.Screen
+            Dim box = CType(OtherMastersTests.Member(screen, "chkMarginTrading"), DevExpress.XtraEditors.CheckEdit)
+            Dim shown = Function() CType(screen.GetType().GetField("lousrOtherDetails").GetValue(screen), Control)
+            OtherMastersTests.Doing(Sub() box.Checked = True)
+            Dim first = shown()
+            OtherMastersTests.Doing(Sub() box.Checked = False)
+            OtherMastersTests.Doing(Sub() box.Checked = True)
+            Assert.True(first.IsDisposed)
+            Assert.Same(shown(), CType(OtherMastersTests.Member(screen, "tbpageOtherdetails"), Control).Controls.Cast(Of Control)().Single())
+            Assert.Equal(DockStyle.Fill, shown().Dock)
+        Finally
+            OtherMastersTests.Doing(Sub() OtherMastersTests.Buttons(opened.Screen).Single(Function(i) i.Name = "clear").PerformClick())
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>A firm's user-defined labels 1 and 3 (no 2) each get their caption, placed by their label number.</summary>
+    <Fact>
+    Public Sub UserDefinedLabelsArePlacedByTheirNumber()
+        Dim opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification")
+        Try
+            ReportsTests.Execute("insert into ldbo.tblmasterlabelidentifier (clabelidentifier, cdatatype, nlabelnumber, cfirmnumber) values ('First', 'Character', 1, 'T23'), ('Third', 'Character', 3, 'T23')")
+            Dim screen = opened.Screen
+            OtherMastersTests.Doing(Sub() screen.GetType().GetMethod("ShowLabelidentifier").Invoke(screen, {"T23"}))
+            Dim labels = screen.GetType().GetField("lousruserdefined").GetValue(screen)
+            Dim caption = Function(name As String) CType(labels.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(labels), Control).Text
+            Assert.Equal("  " & "First".PadRight(20), caption("LabelControl89"))
+            Assert.Equal("  " & "Third".PadRight(20), caption("LabelControl163"))
+        Finally
+            ReportsTests.Execute("delete from ldbo.tblmasterlabelidentifier where cfirmnumber = 'T23'")
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class

@@ -329,6 +329,27 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>Client Import from View (New): Refresh for a firm with no pending forms empties the list.</summary>
+    <Fact>
+    Public Sub ClientViewImportRefreshOfAFirmWithNoFormsEmptiesTheList()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuClientImportView", "frmClientViewImport", shown)
+        Dim screen = opened.Screen
+        Try
+            Dim firm = Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leFirmNumber")
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwClientViewImport")
+            Dim refresh = Sub() Assert.Empty(OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick()))
+            firm.EditValue = "1"
+            refresh()
+            Assert.NotEqual(0, grid.RowCount)
+            firm.EditValue = "2"
+            refresh()
+            Assert.Equal(0, grid.RowCount)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' UTI files export: Export runs the option's procedure, which writes its file from the clients into the database's
     ''' file folder (SP_CCMNORKOMEXPDATA for Norkom over the dates given; SP_TAWCBMFILEGEN, SP_TAWCDPFILEGEN,

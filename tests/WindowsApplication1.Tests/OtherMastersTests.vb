@@ -363,6 +363,25 @@ Public Class OtherMastersTests
         End Try
     End Sub
 
+    ''' <summary>The CM proof master's Save answered No keeps the new proof new, and the next Save adds it.</summary>
+    <Fact>
+    Public Sub CmProofSaveAnsweredNoThenYesAddsTheProof()
+        Dim opened = Me.Opened("mnudocproofmaster", "frmCmProofMaster")
+        Dim screen = opened.Screen
+        Try
+            Click(screen, "Add")
+            Type(screen, "ctxtGroupcode", "PNO")
+            Type(screen, "ctxtGroupDescription", "ProofPNO")
+            CType(Member(screen, "leDocumentDate"), DevExpress.XtraEditors.BaseEdit).EditValue = "D"
+            CType(Member(screen, "cmbKRAEntity"), DevExpress.XtraEditors.BaseEdit).EditValue = "Both"
+            Assert.Equal({"Do You Want To Save"}, Click(screen, "Save", answer:=DialogResult.No))
+            Click(screen, "Save")
+            Assert.Equal("ProofPNO", CStr(Rows("select cproofdesc from tblcmproof where cproofid = 'PNO'").Rows(0)(0)))
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub EmptyCodeShowsTheScreensOwnMessage()
         Dim opened = Me.Opened("mnureason", "frmRejReasonMaster")

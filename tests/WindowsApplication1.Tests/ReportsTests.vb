@@ -113,6 +113,30 @@ Public Class ReportsTests
             Assert.Contains(exported, Function(l) l.Contains("C0002") AndAlso l.Contains("BR01"))
         End Using
     End Sub
+
+    ''' <summary>A ticked column of the client master itself (tblClmast, which the query always names first) is listed
+    ''' with the others: the table is not named twice.</summary>
+    <Fact>
+    Public Sub ClientMasterReportListsATickedColumnOfTheClientMasterTable()
+        Using menu = LoggedInMenu()
+            Execute("insert into tblcolumns (coperator, cprogramselected, ccompcd, ctablename, ccolumnname, ccontrolcaption) values ('ZENSATRO', 'LD', '0000', 'tblClmast', 'cClientName', 'Account Holder')")
+            Try
+                Dim screen = Open(Of WindowsApplication1.frmComRptClmast)(menu, "mnurptClmast")
+                Dim ld = CType(Member(screen, "grVwLdBack"), DevExpress.XtraGrid.Views.Grid.GridView)
+                For r = 0 To ld.RowCount - 1
+                    OtherMastersTests.OnCell(ld, r, "NLDSELECT", Nothing, Keys.Space, Keys.Tab)
+                Next
+                Run(screen, "tabMain_Validated", screen, EventArgs.Empty)
+                CType(Member(screen, "leSortOrder"), DevExpress.XtraEditors.LookUpEdit).EditValue = "TBLLDCLDETAILS.CBRANCHCODE"
+                Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Refresh")))
+                Dim details = CType(Member(screen, "GrVwAllDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Dim c0002 = Enumerable.Range(0, details.RowCount).Single(Function(r) CStr(details.GetRowCellValue(r, "Client Code")) = "C0002")
+                Assert.Equal("VIKRAM DESAI", details.GetRowCellValue(c0002, "Account Holder"))
+            Finally
+                Execute("delete from tblcolumns where ccontrolcaption = 'Account Holder'")
+            End Try
+        End Using
+    End Sub
     ''' <summary>The report items that open frmRptAll, with the report index each handler gives it.</summary>
     Public Shared ReadOnly Property RptAllItems As TheoryData(Of String, Integer)
         Get
