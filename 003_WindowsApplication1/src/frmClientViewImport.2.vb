@@ -39,11 +39,11 @@ Public Class frmClientViewImport
 
             lodatatable = GetDataTable(strsql)
 
+            ' The binding is cleared before the new table is set, because the New and Modified
+            ' queries return different columns.
+            grconClientViewImport.DataSource = Nothing
+            grconClientViewImport.DataSource = lodatatable
             If lodatatable.Rows.Count > 0 Then
-                ' The binding is cleared before the new table is set, because the New and Modified
-                ' queries return different columns.
-                grconClientViewImport.DataSource = Nothing
-                grconClientViewImport.DataSource = lodatatable
 
                 loRepositoryItemCheckEdit.ValueChecked = "1"
                 loRepositoryItemCheckEdit.ValueUnchecked = "0"
@@ -51,9 +51,6 @@ Public Class frmClientViewImport
                 ' Every query above aliases a "Select" column, and this line needs it.
                 grvwClientViewImport.Columns("Select").ColumnEdit = loRepositoryItemCheckEdit
 
-            Else
-                grconClientViewImport.DataSource = Nothing
-                grconClientViewImport.DataSource = lodatatable
             End If
 
 
