@@ -50,9 +50,7 @@ Partial Public Class frmClmastModification
                 ' that is still ticked, otherwise earlier selections would be lost.
                 lousrOtherDetails = New usrOtherDetails
                 lousrOtherDetails.Dock = DockStyle.Fill
-                Do While tbpageOtherdetails.Controls.Count > 0
-                    tbpageOtherdetails.Controls(0).Dispose()
-                Loop
+                DisposePageControls(tbpageOtherdetails)
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -111,9 +109,9 @@ Partial Public Class frmClmastModification
                 tbpageOtherdetails.PageVisible = True
                 ' A fresh usrOtherDetails resets every group. The checks below restore the groups
                 ' whose boxes are still ticked.
-                lousrOtherDetails.Dispose()
                 lousrOtherDetails = New usrOtherDetails
                 lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(tbpageOtherdetails)
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -170,9 +168,9 @@ Partial Public Class frmClmastModification
                 tbpageOtherdetails.PageVisible = True
                 ' A fresh usrOtherDetails resets every group. The checks below restore the groups
                 ' whose boxes are still ticked.
-                lousrOtherDetails.Dispose()
                 lousrOtherDetails = New usrOtherDetails
                 lousrOtherDetails.Dock = DockStyle.Fill
+                DisposePageControls(tbpageOtherdetails)
                 tbpageOtherdetails.Controls.Clear()
                 tbpageOtherdetails.Controls.Add(lousrOtherDetails)
                 showOtherdetails()
@@ -313,11 +311,11 @@ Partial Public Class frmClmastModification
     Private Sub chkCheckEntry_CheckedChanged(sender As Object, e As EventArgs) Handles chkCheckEntry.CheckStateChanged
         If chkCheckEntry.Checked = True Then
             tabpagecheckentry.PageVisible = True
-            lousrcheckentry.Dispose()
             lousrcheckentry = New usrCheckEntry
             lousrcheckentry.Dock = DockStyle.Fill
             ' Clearing before adding keeps a single instance on the page. buildcheckcategory then
             ' fills the new instance.
+            DisposePageControls(tabpagecheckentry)
             tabpagecheckentry.Controls.Clear()
             tabpagecheckentry.Controls.Add(lousrcheckentry)
             buildcheckcategory()
@@ -336,11 +334,11 @@ Partial Public Class frmClmastModification
                 chkUserDefined.Checked = False
             Else
                 tabpageUserDefined.PageVisible = True
-                lousruserdefined.Dispose()
                 lousruserdefined = New UsrUserDefined
                 lousruserdefined.Dock = DockStyle.Fill
                 ' The page is rebuilt on every tick, so any values entered earlier on it are
                 ' discarded.
+                DisposePageControls(tabpageUserDefined)
                 tabpageUserDefined.Controls.Clear()
                 tabpageUserDefined.Controls.Add(lousruserdefined)
                 buildUserDefined()
@@ -360,11 +358,11 @@ Partial Public Class frmClmastModification
                 chkAdharUpdate.Checked = False
             Else
                 tbpageOtherdetails2.PageVisible = True
-                lousrOtherDetails2.Dispose()
                 lousrOtherDetails2 = New UsrOtherDetails2
                 lousrOtherDetails2.Dock = DockStyle.Fill
                 ' A fresh UsrOtherDetails2 resets all five groups. The checks below re-enable
                 ' those whose boxes are still ticked.
+                DisposePageControls(tbpageOtherdetails2)
                 tbpageOtherdetails2.Controls.Clear()
                 tbpageOtherdetails2.Controls.Add(lousrOtherDetails2)
                 showOtherdetails()
@@ -407,11 +405,11 @@ Partial Public Class frmClmastModification
                 chkCategoryChange.Checked = False
             Else
                 tbpageOtherdetails2.PageVisible = True
-                lousrOtherDetails2.Dispose()
                 lousrOtherDetails2 = New UsrOtherDetails2
                 lousrOtherDetails2.Dock = DockStyle.Fill
                 ' A fresh UsrOtherDetails2 resets all five groups, and the checks below restore
                 ' them from the boxes.
+                DisposePageControls(tbpageOtherdetails2)
                 tbpageOtherdetails2.Controls.Clear()
                 tbpageOtherdetails2.Controls.Add(lousrOtherDetails2)
                 showOtherdetails()
