@@ -232,16 +232,17 @@ Public Class frmCommodityDetMod
                     .Add("icCommodityitemdetails¥i¥c¥")
                     .Add("ictrasmit¥i¥c¥" & ictransmit)
                 End With
-                ' A reply starting with "99" is treated as success, and the text after the first
-                ' two characters is shown as the message.
-                LnRetval = LD_ExecProcedure("ZENSATRO.sp_commoditydetUpdate", lcarrayList, gcUserId, gcUserPass, gcDataString(0), 1)
-                ' The LD code is checked only after the procedure has already run. When it is
-                ' empty, the procedure's reply is not shown and the form reloads.
+                ' The LD code is checked before the procedure runs. When it is
+                ' empty, the procedure is not called and the form reloads.
                 If ctxtLdCode.Text = "" Then
                     XtraMessageBox.Show("No data Found", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                     refreshForm()
                     Exit Sub
-                ElseIf LnRetval.Substring(0, 2) <> "99" Then
+                End If
+                ' A reply starting with "99" is treated as success, and the text after the first
+                ' two characters is shown as the message.
+                LnRetval = LD_ExecProcedure("ZENSATRO.sp_commoditydetUpdate", lcarrayList, gcUserId, gcUserPass, gcDataString(0), 1)
+                If LnRetval.Substring(0, 2) <> "99" Then
                     XtraMessageBox.Show(LnRetval.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                     Exit Sub
                 End If
@@ -607,14 +608,15 @@ Public Class frmCommodityDetMod
                 .Add("icCommodityitemdetails¥i¥c¥" & lcstr)
                 .Add("ictrasmit¥i¥c¥" & ictransmit)
             End With
-            ' On a reply other than "99" the form reloads from the database. On success it does
-            ' not reload, so the grid keeps showing the values as edited.
-            LnRetval = LD_ExecProcedure("ZENSATRO.sp_commoditydetUpdate", lcarrayList, gcUserId, gcUserPass, gcDataString(0), 1)
             If ctxtLdCode.Text = "" Then
                 XtraMessageBox.Show("No data Found", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                 refreshForm()
                 Exit Sub
-            ElseIf LnRetval.Substring(0, 2) <> "99" Then
+            End If
+            ' On a reply other than "99" the form reloads from the database. On success it does
+            ' not reload, so the grid keeps showing the values as edited.
+            LnRetval = LD_ExecProcedure("ZENSATRO.sp_commoditydetUpdate", lcarrayList, gcUserId, gcUserPass, gcDataString(0), 1)
+            If LnRetval.Substring(0, 2) <> "99" Then
                 XtraMessageBox.Show(LnRetval.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                 refreshForm()
                 Exit Sub
