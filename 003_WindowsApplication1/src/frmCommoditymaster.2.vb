@@ -177,7 +177,7 @@ Public Class frmCommoditymaster
             ' duplicate check runs before the confirmation, so an existing item is reported
             ' without asking.
             lcSql = lcSql + " where cexchangecode ='" & Me.leExchange.Text.Trim().Replace("'", "''") & "'"
-            lcSql = lcSql + " and upper(trim(tblcommodityitem.ccommodityitem)) ='" & ctxtCommodityitem.Text.Trim().Replace("'", "''") & "'"
+            lcSql = lcSql + " and upper(trim(tblcommodityitem.ccommodityitem)) ='" & ctxtCommodityitem.Text.Trim().ToUpper().Replace("'", "''") & "'"
             lcSql = lcSql + " order by ccommodityitem "
             lodatatable = LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcResult)
             If lodatatable.Rows.Count > 0 Then
