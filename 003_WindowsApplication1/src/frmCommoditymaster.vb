@@ -91,11 +91,11 @@ Public Class frmCommoditymaster
             If bret = False Then
                 Exit Sub
             End If
-            pcBrowseOption = gcSaveMode
-            ' The mode is set before the question is asked, so No or Cancel still leave it at
-            ' gcSaveMode. In that mode Escape no longer offers to exit.
+            ' The mode is set only once the save is confirmed, so No or Cancel leave the current
+            ' mode as it was.
             lcAnswer = XtraMessageBox.Show("Do you want to save the changes ?", gcDialogCaption + Text, MessageBoxButtons.YesNoCancel)
             If lcAnswer = Windows.Forms.DialogResult.Yes Then
+                pcBrowseOption = gcSaveMode
                 Dim arrcomm As New ArrayList
                 With arrcomm
                     .Add("Bro_iname=")
@@ -306,7 +306,7 @@ Public Class frmCommoditymaster
         Dim pcBrowQry As String = ""
         Dim pcBrowQry1 As String = ""
         Try
-            pcBrowQry = prvLDCommodity.getLDCommoditymaster(Common.gcYEAR, 1, oldcommem.Trim, oldexchange.Trim, Common.gcLYCODE)
+            pcBrowQry = prvLDCommodity.getLDCommoditymaster(Common.gcYEAR, 1, oldexchange.Trim, oldcommem.Trim, Common.gcLYCODE)
             p_dtgrid = clscore.CSCreateDataTable(pcBrowQry, Common.DBCOMMONCLOUD, Common.gcSQLConstr, Common.gcConstr(0), pcBrowQry1, Common.gcLYCODE)
             If p_dtgrid.Rows.Count > 0 Then
                 leExchange.Text = p_dtgrid.Rows(0)("Exchange").ToString.Trim
@@ -347,9 +347,9 @@ Public Class frmCommoditymaster
         If Not p_dtgrid Is Nothing Then
             If p_dtgrid.Rows.Count > 0 Then
                 Me.grconldcommoditydet.DataSource = p_dtgrid.DefaultView
-                ' Captions are assigned by position and take the whole piece as text. For example,
-                ' column 0 is captioned "EXCHANGE=120".
-                Dim pcColformat As String = "EXCHANGE=120,COMMODITY=300"
+                ' Captions are assigned by position and take the name before "=". For example,
+                ' column 0 is captioned "COMMODITY".
+                Dim pcColformat As String = "COMMODITY=300,EXCHANGE=120"
                 Dim pcOutputSplitArray() As String
                 pcOutputSplitArray = Split(pcColformat, ",")
                 ' A mismatch only warns. With more than two columns, the third one raises
@@ -359,7 +359,7 @@ Public Class frmCommoditymaster
                 End If
                 Dim pcCtr As Integer
                 For pcCtr = 0 To (p_dtgrid.Columns.Count - 1)
-                    p_dtgrid.Columns(pcCtr).Caption = pcOutputSplitArray(pcCtr)
+                    p_dtgrid.Columns(pcCtr).Caption = Split(pcOutputSplitArray(pcCtr), "=")(0)
                 Next
                 grvwldcommoditydet.BestFitColumns()
             End If
