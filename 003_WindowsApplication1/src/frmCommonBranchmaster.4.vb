@@ -130,10 +130,10 @@ Partial Public Class frmCommonBranchmaster
         If Not IsAccessGiven(strMName, strAType) Then Exit Sub
 
         Try
-            ' Adding is allowed only once at least one branch record is loaded. Otherwise the user
-            ' gets a message and no mode changes.
-            If (Fillcommonbrmasterds.Rows.Count > 0) Then
+            ' Adding is allowed whether or not any branch record is loaded yet.
+            If (Fillcommonbrmasterds.Rows.Count >= 0) Then
 
+                frmcmn.LD_ClearControls(Me)
                 BtnMode = "Add"
                 frmcmn.LD_EnableChange(Me, True)
                 objToolbar.LD_EnableDisableToolBar(brMainMenu, BarType.Add)
