@@ -123,11 +123,9 @@ Partial Public Class frmCommonBranchmaster
 
                 Case DialogResult.No
                     objLDFunctions.LD_EnableChange(Me, True)
-                    ' The branch code stays editable only if the pending action was Add. This must
-                    ' be read before strAction is reset on the next line, or the field would
-                    ' always be disabled.
+                    ' The branch code stays editable only if the pending action is Add. The action
+                    ' is kept, so the next save sends it again.
                     ctxtBranchCode.Enabled = IIf(strAction = ClsFunctionCall.Add, True, False)
-                    strAction = ClsFunctionCall.Edit
 
                 Case DialogResult.Cancel
                     strAction = ClsFunctionCall.Edit
@@ -208,6 +206,8 @@ Partial Public Class frmCommonBranchmaster
 
         Catch ex As Exception
             HandleError(ex, Me)
+        Finally
+            frmSearch.Dispose()
         End Try
     End Sub
 
