@@ -95,6 +95,10 @@ Partial Public Class frmCommonBranchmaster
 
     Private Sub grVwCommonBranch_Click(sender As Object, e As System.EventArgs) Handles grVwCommonBranch.Click
         Try
+            If pDataDisplaystatus = TagVB.EnumDisplayStatus.EditModeNew Or pDataDisplaystatus = TagVB.EnumDisplayStatus.EditModeEdit Then
+                Exit Sub
+            End If
+
             Dim intRowCnt As Integer
             intRowCnt = grVwCommonBranch.GetFocusedDataSourceRowIndex
 
@@ -151,6 +155,8 @@ Partial Public Class frmCommonBranchmaster
 
         Catch ex As Exception
             ShowErrorMessage(ex, Me)
+        Finally
+            _frmSearchtext.Dispose()
         End Try
 
 
@@ -197,8 +203,9 @@ Partial Public Class frmCommonBranchmaster
 
     Private Sub ctxtNSDLBranch_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ctxtNSDLBranch.KeyDown
 
+        Dim _frmSearchtext As New frmCommonSearch
+
         Try
-            Dim _frmSearchtext As New frmCommonSearch
 
             If pDataDisplaystatus = TagVB.EnumDisplayStatus.View Then
                 Exit Sub
@@ -226,6 +233,8 @@ Partial Public Class frmCommonBranchmaster
 
         Catch ex As Exception
             ShowErrorMessage(ex, Me)
+        Finally
+            _frmSearchtext.Dispose()
         End Try
 
     End Sub
@@ -304,6 +313,8 @@ Partial Public Class frmCommonBranchmaster
 
         Catch ex As Exception
             ShowErrorMessage(ex, Me)
+        Finally
+            _frmSearchtext.Dispose()
         End Try
 
 
@@ -322,11 +333,10 @@ Partial Public Class frmCommonBranchmaster
             End If
 
 
-            ' This check sends ctxtBranchCode.Text together with the selected firm, not the text
-            ' of this field.
+            ' This check sends the text of this field together with the selected firm.
             String_Value = oCmnMasterother.getInstitutionalClientMast( _
                                 LDintOption, 28, LDcLiteral1, LDcLiteral2, leLDFirmName.EditValue.ToString.Trim, _
-                                LDcLiteral3, LDcLiteral4, LDcLiteral5, LDcLiteral6, LDcLiteral7, ctxtBranchCode.Text, _
+                                LDcLiteral3, LDcLiteral4, LDcLiteral5, LDcLiteral6, LDcLiteral7, ctxtLDBranch.Text, _
                                 LDcLiteral8, gblNumericLiterals.NumericValue2, LDintLimitRecords)
 
             strOutFlag = DtClientAddr.GetRecord(String_Value, LDintLimitRecords)
