@@ -100,6 +100,7 @@ Partial Public Class frmCommonBranchmaster
     End Sub
     Private Sub GridEnterKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grVwCommonBranch.KeyDown
         Try
+            If e.KeyCode <> Keys.Enter Then Exit Sub
             If StrAddEditFlag = gc_db_add Or StrAddEditFlag = gc_db_edit Then Exit Sub
             ' This is the data-source index rather than the visible row handle, so it still maps
             ' to the right dtGrid row after the grid is sorted or filtered.
