@@ -17,8 +17,8 @@ Public Class frmCommonBranchmaster
     Private moConnect As DataTable
     Private moCCMToolTipCtrl As New CCMToolTipCtrl
     ''' <summary>
-    ''' The current action: "I" add, "U" edit, "D" delete, "R" refresh, "X" after a save is declined
-    ''' or cancelled. It is "" only until the first of these.
+    ''' The current action: "I" add, "U" edit, "D" delete, "R" refresh, "X" after a save is
+    ''' cancelled. It is "" only until the first of these.
     ''' </summary>
     Private mCuact As String = ""
     Private Event frmAdd()
@@ -255,6 +255,7 @@ Public Class frmCommonBranchmaster
                 Next
                 ' The common branch code is the row's key and cannot be changed on edit.
                 ctxtBranchCode.Enabled = False
+                DNFillDisplay.Enabled = False
                 leLDFirmName.Focus()
             Else
                 XtraMessageBox.Show("No Master Details Exist", "ZENSATRO - " & Text, MessageBoxButtons.OK)
@@ -386,7 +387,6 @@ Public Class frmCommonBranchmaster
                 ' Declining the save keeps the fields open. The branch code stays editable only
                 ' for an insert, because it is the key of an existing row.
                 ctxtBranchCode.Enabled = IIf(mCuact = "I", True, False)
-                mCuact = "X"
             ElseIf lnMsgResult = vbCancel Then
                 mCuact = "X"
                 moLdcommFunc.LD_ClearControls(Me)
@@ -419,10 +419,10 @@ Public Class frmCommonBranchmaster
         End Try
     End Sub
     Private Sub frmCommonBranchmaster_frmFind() Handles Me.frmFind
+        Dim MsFrm As New frmCommonSearch
         Try
             Dim LcStr As String = ""
             Dim gstrfields As String()
-            Dim MsFrm As New frmCommonSearch
             LcStr = ""
             LcStr += " Select tblCommonbrmast.cCommonbranchcode as ""Common Branch Code"", "
             LcStr += " ldbo.tblfirmcreation.cFirmname as ""Firm Name"",tblCommonbrmast.cLdbranchcode as ""Ld Branch Code"", "
@@ -454,6 +454,8 @@ Public Class frmCommonBranchmaster
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            MsFrm.Dispose()
         End Try
     End Sub
     Private Sub frmCommonBranchmaster_frmBrowse() Handles Me.frmBrowse
@@ -547,7 +549,6 @@ Public Class frmCommonBranchmaster
     ''' </summary>
     Private Sub frmCommonBranchmaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = Chr(Keys.Escape) Then
-            mCuact = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -603,6 +604,7 @@ Public Class frmCommonBranchmaster
     End Sub
     Private Sub grVwCommonBranch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grVwCommonBranch.Click
         Try
+            If mCuact = "I" Or mCuact = "U" Then Exit Sub
             Dim lnRec As Int32 = grVwCommonBranch.GetFocusedDataSourceRowIndex
             If lnRec < 0 Then Exit Sub
             DisplayRecords(moDataTable.Rows(lnRec).Item(0))
@@ -633,6 +635,8 @@ Public Class frmCommonBranchmaster
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            MsFrm.Dispose()
         End Try
     End Sub
     Private Sub ctxtCDSLBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxtCDSLBranch.Validating
@@ -666,8 +670,8 @@ Public Class frmCommonBranchmaster
         End Try
     End Sub
     Private Sub ctxtNSDLBranch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtNSDLBranch.KeyDown
+        Dim MsFrm As New frmCommonSearch
         Try
-            Dim MsFrm As New frmCommonSearch
             Dim gstrFields As String()
             If mCuact = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
@@ -684,6 +688,8 @@ Public Class frmCommonBranchmaster
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            MsFrm.Dispose()
         End Try
     End Sub
 
@@ -713,9 +719,9 @@ Public Class frmCommonBranchmaster
         End Try
     End Sub
     Private Sub ctxtLDBranch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtLDBranch.KeyDown
-        Dim MsFrm As New frmCommonSearch
         Dim Gstrfields As String()
         If mCuact = "" Then Exit Sub
+        Dim MsFrm As New frmCommonSearch
         Try
             If e.KeyCode = Keys.F2 Then
                 pHelpon = "LDBranch"
@@ -734,6 +740,8 @@ Public Class frmCommonBranchmaster
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            MsFrm.Dispose()
         End Try
     End Sub
 
@@ -834,6 +842,7 @@ Public Class frmCommonBranchmaster
     End Sub
     Private Sub grVwCommonBranch_KeyDown(sender As Object, e As KeyEventArgs) Handles grVwCommonBranch.KeyDown
         Try
+            If e.KeyCode <> Keys.Enter Then Exit Sub
             If mCuact = "I" Or mCuact = "U" Then Exit Sub
             Dim lnRec As Int32 = grVwCommonBranch.GetFocusedDataSourceRowIndex
             If lnRec < 0 Then Exit Sub
