@@ -578,7 +578,7 @@ Partial Class frmCommonBranchmaster
         Me.CLDBRANCHCODE.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.CLDBRANCHCODE.Caption = "LD Branch"
         Me.CLDBRANCHCODE.ColumnEdit = Me.RepositoryItemComboBox1
-        Me.CLDBRANCHCODE.FieldName = "CCOMMONBRANCHCODE"
+        Me.CLDBRANCHCODE.FieldName = "CLDBRANCHCODE"
         Me.CLDBRANCHCODE.Name = "CLDBRANCHCODE"
         Me.CLDBRANCHCODE.Visible = True
         Me.CLDBRANCHCODE.VisibleIndex = 2
