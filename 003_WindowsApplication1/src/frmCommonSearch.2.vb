@@ -96,7 +96,7 @@ Partial Public Class frmCommonSearch
                 End Using
                 os_RndTag = CStr(CSng((BitConverter.ToUInt32(rndBytes, 0) >> 8) / 16777216.0))
                 sql = sql + " -- " + os_RndTag
-                Logger.WriteLog(LogCategory.Information, "[Encryption Before] : " & sql)
+                Logger.WriteLog(LogCategory.Information, "[Encryption Before] : " & os_RndTag)
                 sql = CommonCryptoEngine.EncryptSql(sql, g_SqlSite)
                 Logger.WriteLog(LogCategory.Information, "[Encryption After] : " & sql)
             End If
