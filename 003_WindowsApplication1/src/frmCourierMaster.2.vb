@@ -177,8 +177,8 @@ Public Class frmCourierMaster : Implements IMenuDetails
             ' If the code is not found, the fields keep their previous values rather than being
             ' cleared.
             If loDatatable.Rows.Count = 0 Then Exit Sub
-            ctxtCourierCode.Text = loDatatable(0).Item("ccouriercode")
-            ctxtCourierName.Text = Trim(loDatatable(0).Item("ccouriername").ToString)
+            ctxtCourierCode.Text = loDatatable.Rows(0).Item("ccouriercode")
+            ctxtCourierName.Text = Trim(loDatatable.Rows(0).Item("ccouriername").ToString)
         Catch loExp As Exception
             CatchOperations(loExp, Me)
         End Try
@@ -338,7 +338,7 @@ Public Class frmCourierMaster : Implements IMenuDetails
                 ' mode. Any other result keeps the form in its current mode, so the user can
                 ' correct the values and save again.
                 If lcResult.Substring(0, 2) <> "99" Then
-                    XtraMessageBox.Show(lcResult.Substring(7), "Courier Master Save", MessageBoxButtons.OK)
+                    XtraMessageBox.Show(lcResult.Substring(2), "Courier Master Save", MessageBoxButtons.OK)
                     Exit Sub
                 Else
                     XtraMessageBox.Show(lcResult.Substring(2), "Courier Save", MessageBoxButtons.OK)
@@ -358,10 +358,11 @@ Public Class frmCourierMaster : Implements IMenuDetails
                 dnFillDisplay.Enabled = True
                 mCucat = ""
             ElseIf lcTest = 7 Then 'no
-                mCucat = "U"
+                WaitForm.Instance("Loading...", Nothing) = False
                 moLdcommFunc.LD_EnableChange(Me, True)
-                ctxtCourierCode.Enabled = False
+                ctxtCourierCode.Enabled = (mCucat = "I")
             ElseIf lcTest = vbCancel Then
+                WaitForm.Instance("Loading...", Nothing) = False
                 mCucat = ""
                 moLdcommFunc.LD_EnableChange(Me, False)
                 For Each gotoolbutton In Me.brMainMenu.Items
@@ -493,6 +494,7 @@ Public Class frmCourierMaster : Implements IMenuDetails
     Private Sub grvwCourierMast_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles grvwCourierMast.RowCellClick
         Dim lcrow As Integer
         Try
+            If mCucat = "I" Or mCucat = "U" Then Exit Sub
             If moDatatable.Rows.Count > 0 Then
                 lcrow = grvwCourierMast.FocusedRowHandle
                 DisplayRecords(grvwCourierMast.GetRowCellValue(lcrow, "Courier Code"))
