@@ -208,10 +208,10 @@ Public Class frmCourierMaster
                 Exit Sub
             Else
                 If dtScheduleData.Rows.Count() = 0 Then Exit Sub
-                ctxtCourierCode.Text = dtScheduleData(0)("CourierCode")
+                ctxtCourierCode.Text = dtScheduleData.Rows(0)("CourierCode")
                 ' ToString turns a null name into "" before Trim. The code value is assigned
                 ' without conversion.
-                ctxtCourierName.Text = Trim(dtScheduleData(0)("CourierName").ToString)
+                ctxtCourierName.Text = Trim(dtScheduleData.Rows(0)("CourierName").ToString)
             End If
         Catch ex As Exception
             LD_WriteLogError(ex, Me)
@@ -235,12 +235,12 @@ Public Class frmCourierMaster
                 LDFuncCom.LD_ClearControls(Me)
                 pcTypeUsage = "Add"
                 LDFuncCom.LD_EnableChange(Me, True)
-                ' The whole toolbar is disabled first, and then Submit and Cancel are disabled
+                ' The whole toolbar is disabled first, and then Submit and Cancel are enabled
                 ' again by caption.
                 toolbar.LD_EnableDisableToolBar(brMainMenu, False)
                 For Each rMenuItem In brMainMenu.Items
                     If (rMenuItem.Caption = "Submit") Or (rMenuItem.Caption = "Cancel") Then
-                        rMenuItem.Enabled = False
+                        rMenuItem.Enabled = True
                     End If
                 Next
 
@@ -263,7 +263,7 @@ Public Class frmCourierMaster
                     toolbar.LD_EnableDisableToolBar(brMainMenu, False)
                     For Each rMenuItem In brMainMenu.Items
                         If (rMenuItem.Caption = "Submit") Or (rMenuItem.Caption = "Cancel") Then
-                            rMenuItem.Enabled = False
+                            rMenuItem.Enabled = True
                         End If
                     Next
 
@@ -376,7 +376,7 @@ Public Class frmCourierMaster
 
                 Dim pcUpdateString As String = gDBQuery("CourierMaster", lstString, GlConnection, GlConnectionString, datacolSort(0)(0), 1)
                 If Not pcUpdateString.Substring(0, 2) = "1," Then
-                    Dim rlyD As DialogResult = XtraMessageBox.Show(pcUpdateString.Substring(7), "Courier Master", MessageBoxButtons.OK)
+                    Dim rlyD As DialogResult = XtraMessageBox.Show(Trim(pcUpdateString.Substring(2)), "Courier Master", MessageBoxButtons.OK)
                     Exit Sub
                 Else
                     Dim rly As DialogResult = XtraMessageBox.Show(pcUpdateString.Substring(2), "Courier Master", MessageBoxButtons.OK)
@@ -395,12 +395,14 @@ Public Class frmCourierMaster
                     pcTypeUsage = ""
                 End If
             ElseIf pcAnswer = DialogResult.No Then
+                WaitForm.Instance("Please Wait...", Nothing) = False
                 pcTypeUsage = "Edit"
                 LDFuncCom.LD_EnableChange(Me, True)
                 ' In Edit mode reached this way, the key field cannot be changed.
                 ctxtCourierCode.Enabled = False
 
             ElseIf pcAnswer = DialogResult.Cancel Then
+                WaitForm.Instance("Please Wait...", Nothing) = False
                 pcTypeUsage = ""
                 LDFuncCom.LD_EnableChange(Me, False)
                 For Each rMenuItem In brMainMenu.Items
@@ -410,10 +412,10 @@ Public Class frmCourierMaster
                         rMenuItem.Enabled = True
                     End If
                 Next
+                LoadGrid()
                 rowPosition = dnFillDisplay.Position
                 ManageControls()
                 dnFillDisplay.Position = rowPosition
-                LoadGrid()
                 If dtCourierMAst.Rows.Count Then
                     GetDataToTextBox(dtCourierMAst.Rows(0).Item(0))
                 Else
@@ -539,6 +541,7 @@ Public Class frmCourierMaster
     Private Sub grvwCourierMast_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles grvwCourierMast.RowCellClick
         'On Clcik of each row(record) the data in the textbox and combobox are shown 
         Try
+            If pcTypeUsage = "Add" Or pcTypeUsage = "Edit" Then Exit Sub
             If dtCourierMAst.Rows.Count > 0 Then
                 Dim lnPos As Integer
                 lnPos = grvwCourierMast.FocusedRowHandle
