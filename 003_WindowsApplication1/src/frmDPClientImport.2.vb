@@ -15,6 +15,7 @@ Public Class frmDPClientImport
     Private IsExiting As Boolean
     Private Repchkselect As New RepositoryItemCheckEdit
     Private moLdcommFunc As New LDcommonFunctions
+    Private Shared ReadOnly moGridFont As New System.Drawing.Font("Bookman Old Style", 7.8!)
     Private Sub btnrefresh_Click_1(sender As Object, e As EventArgs) Handles btnrefresh.Click
         Try
             If cmbDPOption.Text = "" Then
@@ -42,10 +43,9 @@ Public Class frmDPClientImport
                 csql += " tbltemp, dpcdsl.tblclientmaster@cmcdsllink dpcdsltblclientmaster"
                 csql += " where dpcdsltblclientmaster.cclientboid = tbltemp.cclientboid"
                 moLDViewGrid = ModDataCall.LD_DataTable(csql, gcUserId, gcUserPass, gcDataString(0), cError)
-                ' When the query returns no rows, the grid stays bound to whatever it showed
-                ' before.
+                ' The grid is rebound on every refresh, even when the query returns no rows.
+                grvConClientImport.DataSource = moLDViewGrid.DefaultView
                 If moLDViewGrid.Rows.Count > 0 Then
-                    grvConClientImport.DataSource = moLDViewGrid.DefaultView
                     ' The editor is assigned after binding because the "Select" column only exists
                     ' once the data source is set.
                     grvwClientImport.Columns("Select").ColumnEdit = Repchkselect
@@ -69,8 +69,8 @@ Public Class frmDPClientImport
                 csql += " tbltemp, dpnsdl.tblclientmaster@cmnsdllink dpnsdltblclientmaster"
                 csql += " where dpnsdltblclientmaster.cclientboid = tbltemp.cclientboid"
                 moLDViewGrid = ModDataCall.LD_DataTable(csql, gcUserId, gcUserPass, gcDataString(0), cError)
+                grvConClientImport.DataSource = moLDViewGrid.DefaultView
                 If moLDViewGrid.Rows.Count > 0 Then
-                    grvConClientImport.DataSource = moLDViewGrid.DefaultView
                     grvwClientImport.Columns("Select").ColumnEdit = Repchkselect
                 End If
             End If
@@ -86,8 +86,8 @@ Public Class frmDPClientImport
                 ' Re-enables the menu entry that opens this screen.
                 frmMenu.mnudpclientimport.Enabled = True
                 Me.Close()
+                ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Exit, frmMenu.mnudpclientimport)
             End If
-            ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Exit, frmMenu.mnudpclientimport)
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
@@ -179,14 +179,17 @@ Public Class frmDPClientImport
             Return
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            WaitForm.Instance("Loading...", Nothing) = False
         End Try
     End Sub
     Private Sub btnexcel_Click(sender As Object, e As EventArgs) Handles btnexcel.Click
         Try
             Dim lFocusRowHandle As Integer = grvwClientImport.FocusedRowHandle
-            ' Only the focused row's tick is tested here. The export itself takes every ticked row
+            ' Ticks are tested across the underlying table. The export itself takes every ticked row
             ' from the underlying table, including rows hidden by a filter.
-            If grvwClientImport.GetRowCellValue(lFocusRowHandle, "Select") = 0 Then
+            Dim lSourceView As DataView = TryCast(grvwClientImport.DataSource, DataView)
+            If lSourceView Is Nothing OrElse lSourceView.Table.Select("Select =" & 1).Length = 0 Then
                 XtraMessageBox.Show("No Records Selected Yet", "ZENSATRO - " & Text, MessageBoxButtons.OK)
                 Return
             End If
@@ -217,7 +220,7 @@ Public Class frmDPClientImport
     End Sub
     Private Sub chkselectall_CheckedChanged(sender As Object, e As EventArgs) Handles chkselectall.CheckedChanged
         Try
-            If grvwClientImport.RowCount = 0 Then
+            If grvwClientImport.RowCount = 0 AndAlso chkselectall.Checked Then
                 XtraMessageBox.Show("No Record Selected", "ZENSATRO - " & Text, MessageBoxButtons.OK)
                 chkselectall.Checked = False
                 Return
@@ -246,7 +249,7 @@ Public Class frmDPClientImport
     Private Sub grvwClientImport_GotFocus(sender As Object, e As EventArgs) Handles grvwClientImport.GotFocus
         ' AppearanceObject.DefaultFont is shared, so this changes the default font for every
         ' DevExpress control in the process, not just this grid.
-        DevExpress.Utils.AppearanceObject.DefaultFont = New System.Drawing.Font("Bookman Old Style", 7.8!)
+        DevExpress.Utils.AppearanceObject.DefaultFont = moGridFont
     End Sub
     Private Sub cmbimportlist_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles cmbDPOption.Validating
         ' Runs when focus leaves the depository box. It resets select-all, and the corporate
