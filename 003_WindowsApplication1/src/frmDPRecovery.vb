@@ -194,7 +194,7 @@ Public Class frmDPRecovery
             If CcmSysCompCode = SysCompCodes.cRENRITO Then
                 sSql = sSql & LD_TrimEqualCond("regionsol", "RESOLVED")
             End If
-            sSql = sSql & vbCrLf & " order by itemPostDate desc "
+            sSql = sSql & vbCrLf & " order by UCCCode "
             With fclst
                 .pcBrowFormCap = "DP "
                 .pcColWidth = "UCC Code : 250, Client Name : 250"
@@ -236,7 +236,7 @@ Public Class frmDPRecovery
             pcStr = pcStr & vbCrLf & "left join (SELECT * FROM LdClientDpDetail where FolderModify<>'D') tbl4 on tbl1.postdate=tbl4.postdate and tbl3.clientcd= tbl4.deptClientcode "
             pcStr = pcStr & vbCrLf & "Left JOIN LDItemCard tbl5 ON tbl4.deptClientcode=tbl5.itemClientCode "
             pcStr = pcStr & vbCrLf & "left JOIN LDClientDPdetail dpClientDets ON dpClientDets.DPClientCode = tbl5.ItemclientCode"
-            pcStr = pcStr & vbCrLf & " AND tbl1.DPCompId_tbl1.DPAccount Like " & CcmSysCodeSeparator & Replace(pcUccCode, "'", "''") & "%" & CcmSysCodeSeparator
+            pcStr = pcStr & vbCrLf & " where tbl1.DPCompId||'-'&& tbl1.DPAccount Like " & CcmSysCodeSeparator & Replace(pcUccCode, "'", "''") & "%" & CcmSysCodeSeparator
 
             DtbMain = Fill_ReturnValue(pcStr, Nothing)
 
@@ -335,7 +335,7 @@ Public Class frmDPRecovery
             ' RowCount counts only rows that pass the auto filter row, so ticked rows that are
             ' filtered out are not sent.
             For ctr As Integer = 0 To grvwDPdetails.RowCount - 1
-                If grvwDPdetails.GetRowCellValue(ctr, "Selected") = 1D Then
+                If Not IsDBNull(grvwDPdetails.GetRowCellValue(ctr, "Selected")) AndAlso grvwDPdetails.GetRowCellValue(ctr, "Selected") = 1D Then
                     TrCode &= grvwDPdetails.GetRowCellValue(ctr, "trancode").ToString & "," & grvwDPdetails.GetRowCellValue(ctr, "NoofHolders").ToString & "|"
                 End If
             Next
@@ -365,15 +365,15 @@ Public Class frmDPRecovery
                 Exit Sub
             End If
             XtraMessageBox.Show(RecordSet3.Substring(2), "MaxVoucher: " & Me.Text, System.Windows.Forms.MessageBoxButtons.OK)
-            ' Reloads using the DP UCC code shown on screen, not the text originally used for the
-            ' lookup.
-            setctrlValue(ctxtUCCcode.Text)
+            ' Reloads using the code originally used for the lookup, not the DP UCC code shown on
+            ' screen.
+            setctrlValue(pcdematcode)
         Catch ex As Exception
             HandleError(ex, Me)
         End Try
     End Sub
     ''' <summary>
-    ''' Runs the same account list as the browse, ordered by ClientName. The first "|"-separated
+    ''' Runs the same account list as the browse, ordered by DPShortName. The first "|"-separated
     ''' piece of the chosen row is used as the lookup code.
     ''' </summary>
     Private Sub frmDPRecovery_SearchButton() Handles Me.SearchButtonEvent
@@ -403,7 +403,7 @@ Public Class frmDPRecovery
                 .pcSearchFormCap = "DP Recovery "
                 .Height = 348
                 .SearchSQL = pcString
-                .OrderBy = " ORDER BY ClientName"
+                .OrderBy = " ORDER BY DPShortName"
                 .SearchFiledsList = "UCC Code¶Client Name¶LastSpecialMsg"
 
                 .ShowDialog(Me)
@@ -430,7 +430,7 @@ Public Class frmDPRecovery
 
         ' Reloads the current account only when one is shown.
         If ctxtUCCcode.Text.Trim() <> "" Then
-            setctrlValue(ctxtUCCcode.Text)
+            setctrlValue(pcdematcode)
         End If
 
     End Sub
