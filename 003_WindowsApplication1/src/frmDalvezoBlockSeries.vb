@@ -240,7 +240,11 @@ Public Class frmDalvezoBlockSeries
             Dim lcResultBranch As DialogResult = .ShowDialog(Me)
             'load the value if a no was passed in showdialog for result
 
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then
+                RemoveHandler loBrow.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+                .Dispose()
+                Exit Sub
+            End If
         End With
         ' Only the first returned value is used, even though multiple selection is allowed.
         Dim lcCurrentIndex() As String = Split(loBrow.pcBrowRetString, aSpfile.GetString(4386))
@@ -250,6 +254,7 @@ Public Class frmDalvezoBlockSeries
         End If
 
         RemoveHandler loBrow.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        loBrow.Dispose()
         loBrow = Nothing
     End Sub
 #End Region
@@ -290,6 +295,7 @@ Public Class frmDalvezoBlockSeries
 
         RemoveHandler loSearch.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
         'load the value if a no was passed in showdialog for result
+        loSearch.Dispose()
         loSearch = Nothing
     End Sub
 #End Region
@@ -299,7 +305,7 @@ Public Class frmDalvezoBlockSeries
         Dim lsDeleteCheck As String = String.Empty
 
         ' Delete goes through SaveData, and the form is reset only when it succeeds.
-        If SaveData(lsDeleteCheck) Then CommonAfterOperation(Nothing)
+        If SaveData(lsDeleteCheck) Then CommonAfterOperation(Nothing) Else lsDeleteCheck = String.Empty
         If Not lsDeleteCheck.Equals(String.Empty) Then
             CcmMsgBox(lsDeleteCheck, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
         End If
