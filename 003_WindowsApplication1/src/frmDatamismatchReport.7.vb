@@ -16,8 +16,8 @@ Partial Public Class FrmDatamismatchReport
     ''' <summary>
     ''' For each ticked category this adds a grid filter, then prompts for export before moving to
     ''' the next ticked item. Each checked item therefore gets its own filter, prompt and file.
-    ''' Filters from earlier items are not cleared here, so a later item's export shows only rows
-    ''' that also pass the earlier filters.
+    ''' Filters from earlier items are cleared first, so each export shows only the rows that
+    ''' pass the current item's filter.
     ''' </summary>
     Private Sub StartGridFilterandFilename()
         Try
@@ -27,6 +27,7 @@ Partial Public Class FrmDatamismatchReport
             Dim filename As String
             For Each itm As DevExpress.XtraEditors.Controls.CheckedListBoxItem In chkcmbLDsubtype.Properties.Items
                 If itm.CheckState = CheckState.Checked Then
+                    GridView1.ClearColumnsFilter()
 
                     ' The same item numbers mean different categories depending on the option.
                     ' Under Option Compare Text this string test ignores case.
@@ -34,11 +35,9 @@ Partial Public Class FrmDatamismatchReport
                         Select Case itm.Value
                             Case 1 ' Invalid Document Status
 
-                                ' A column holds only one FilterInfo. Categories that attach to
-                                ' the same column replace each other when ticked together, e.g. 7,
-                                ' 14, 15 and 16 all use glacct_hightcoa_max. The expression may
-                                ' test other columns; the column only decides where the filter is
-                                ' stored.
+                                ' Earlier filters are cleared for each item, so every category
+                                ' filters on its own. The expression may test other columns; the
+                                ' column only decides where the filter is stored.
                                 GridView1.Columns("OCR_DOC_STATUS").FilterInfo = New ColumnFilterInfo("[OCR_DOC_STATUS] NOT LIKE '%|101%' OR OCR_LDGR_GRP_PK IS NULL", "Invalid Doc Status")
                                 ' The hh-mm-tt format is a 12-hour clock with AM/PM and no
                                 ' seconds. For example, 2:05 PM gives "..._02-05-PM", so two
@@ -57,8 +56,8 @@ Partial Public Class FrmDatamismatchReport
                                 filename = "Sampaguita_Null_HO_Budget_Group_" & Now.ToString("yyyy-MM-dd_hh-mm-tt")
                             Case 5 ' Null HO Budget Account
                                 ' Cases 5 and 6 use the same four tests but store them on
-                                ' different columns. Ticking both keeps both filters, and the
-                                ' second adds no rows of its own.
+                                ' different columns. Ticking both gives two exports of the same
+                                ' rows.
                                 GridView1.Columns("OCR_HO_ACT_GRP_PK").FilterInfo = New ColumnFilterInfo("[OCR_HO_ACT_GRP_PK] IS NULL OR [OCR_WI_ACTG_PK] IS NULL OR OCR_HO_ACT_GRP_PK = 'NOT LINK' OR OCR_WI_ACTG_PK ='NOT LINK'", "Null HO Budget Account")
                                 filename = "Sampaguita_Null_HO_Budget_Account_" & Now.ToString("yyyy-MM-dd_hh-mm-tt")
 
@@ -100,7 +99,7 @@ Partial Public Class FrmDatamismatchReport
 
                             Case 15 ' Unit not tag to loc
                                 ' Stored on glacct_hightcoa_max although the expression does not
-                                ' use that column. It replaces any filter from cases 7, 14 or 16.
+                                ' use that column.
                                 GridView1.Columns("glacct_hightcoa_max").FilterInfo = New ColumnFilterInfo("OCR_HO_ACT_GRP_PK = 'NOT LINK' OR OCR_CO_LOC IS NULL OR OCR_LOC IS NULL", "Unit not tag to loc")
                                 filename = "Sampaguita_Unit_not_tag_to_loc_" & Now.ToString("yyyy-MM-dd_hh-mm-tt")
 
@@ -127,8 +126,8 @@ Partial Public Class FrmDatamismatchReport
 
                             Case 20 'Balance not equal to zero
                                 ' Only rows with a ledger group and a market or non-market amount
-                                ' above zero pass.
-                                GridView1.Columns("OCR_WI_RFRRL_NO").FilterInfo = New ColumnFilterInfo("OCR_LDGR_GRP_PK IS NOT NULL AND (OCR_MRKT_LDGR_AMNT > 0 OR OCR_NON_MRKT_LDGR_AMNT > 0)", "Balance not equal to zero")
+                                ' other than zero pass.
+                                GridView1.Columns("OCR_WI_RFRRL_NO").FilterInfo = New ColumnFilterInfo("OCR_LDGR_GRP_PK IS NOT NULL AND (OCR_MRKT_LDGR_AMNT <> 0 OR OCR_NON_MRKT_LDGR_AMNT <> 0)", "Balance not equal to zero")
                                 filename = "Sampaguita_Balance_not_equal_to_zero_" & Now.ToString("yyyy-MM-dd_hh-mm-tt")
 
                             Case 21 ' HO Budget Account Mismatch
@@ -158,8 +157,7 @@ Partial Public Class FrmDatamismatchReport
                         Select Case itm.Value
                             Case 1 ' AC792 Conversion Error
                                 ' This filter keeps rows whose OCR_CAN_FIELD does not contain the
-                                ' quoted text. Cases 1 to 11 all share the OCR_CAN_FIELD column,
-                                ' so only the last of them ticked stays in effect.
+                                ' quoted text.
                                 GridView1.Columns("OCR_CAN_FIELD").FilterInfo = New ColumnFilterInfo("Not [OCR_CAN_FIELD] LIKE '%AC792 BLOCK_ID IS BLANK/INVALID%'", "AC792 Conversion Error")
                                 filename = "Sampaguita_AC792_Conversion_Error_" & Now.ToString("yyyy-MM-dd_hh-mm-tt")
                             Case 2 ' WBS NUMBER 
@@ -240,8 +238,7 @@ Partial Public Class FrmDatamismatchReport
 
                             Case 20 'DocDate NOt within FP
                                 ' Stored on the postdate_not_within_FP column but tests
-                                ' docdate_not_within_FP. Ticking cases 19 and 20 together leaves
-                                ' only this one.
+                                ' docdate_not_within_FP.
                                 GridView1.Columns("postdate_not_within_FP").FilterInfo = New ColumnFilterInfo("[docdate_not_within_FP] = 'NOT OK'", "DocDate Not Within FP")
                                 filename = "Sampaguita_DocDate_Not_Within_FP" & Now.ToString("yyyy-MM-dd_hh-mm-tt")
 
@@ -263,7 +260,7 @@ Partial Public Class FrmDatamismatchReport
                         End Select
                     End If
 
-                    ' RowCount reflects the filters applied so far. When it is zero, Exit Sub also
+                    ' RowCount reflects this item's filter. When it is zero, Exit Sub also
                     ' skips every remaining ticked item, and the filters stay on the grid.
                     If GridView1.RowCount = 0 Then
                         XtraMessageBox.Show("No data to export", Me.Text)
@@ -318,6 +315,7 @@ Partial Public Class FrmDatamismatchReport
             Next
         Catch ex As Exception
             ' An error on any item ends the loop, so later ticked items are not processed.
+            WaitForm.Instance.Visible = False
             ShowError(ex, Nothing)
         End Try
     End Sub
