@@ -184,9 +184,9 @@ Partial Public Class frmDeliveryDeviceBrok
             End If
             If IsInAddOrEditMode = False Then Exit Sub
             If e.PrevFocusedColumn.Equals(ColEnd) Then
-                ' The end column accepts up to 999999999.9999 here, while the Enter handler allows
-                ' only 999999999.99.
-                If Not pDmForm.ValidateKeyPressForNullAndRange_Grid(False, LRS(811513), 999999999.9999) Then Exit Sub
+                ' The end column accepts up to 999999999.99 here, the same limit as the Enter
+                ' handler.
+                If Not pDmForm.ValidateKeyPressForNullAndRange_Grid(False, LRS(811513), 999999999.99) Then Exit Sub
                 If pDmForm.ValidateEndVal(LRS(811524), LRS(4612243), LRS(811513), False) = False Then Exit Sub
             ElseIf e.PrevFocusedColumn.Equals(ColPBrok) Then
                 pDmForm.ValidateKeyPressForNullAndRange_Grid(False, True, LRS(810532), LRS(4612349))
