@@ -8,6 +8,7 @@ Public Class frmDishonorEntry
     ''' </summary>
     Dim ndays As Integer = 0
     Dim nadddays As Integer = 0
+    Dim lbFilesWritten As Boolean = False
     Private Property loDataTable As Object
     Private Sub frmDishonorEntry_KeyDown(sender As Object, e As KeyEventArgs) Handles MyClass.KeyDown
         Try
@@ -203,9 +204,10 @@ Public Class frmDishonorEntry
         Dim lcErrorField As String = ""
         Dim lcSQLstring As String
         Dim lctokendelivery As String = ""
+        Dim outFile As System.IO.StreamWriter = Nothing
+        Dim outFile1 As System.IO.StreamWriter = Nothing
+        lbFilesWritten = False
         Try
-            Dim outFile As System.IO.StreamWriter
-            Dim outFile1 As System.IO.StreamWriter
             Dim lcreductionstring As String
             If leOption.Text = "Cheque Bounce" Then
                 lctokendelivery = "ChequeBounce_"
@@ -336,7 +338,10 @@ Public Class frmDishonorEntry
 
             outFile1.Flush()
             outFile1.Close()
+            lbFilesWritten = True
         Catch ex As Exception
+            If outFile IsNot Nothing Then outFile.Close()
+            If outFile1 IsNot Nothing Then outFile1.Close()
             CatchOperations(ex, Nothing)
         End Try
     End Sub
@@ -377,6 +382,7 @@ Public Class frmDishonorEntry
             lcans = XtraMessageBox.Show("Do You Want To Generate the File", "ZENSATRO -" & Me.Text, MessageBoxButtons.YesNoCancel)
             If lcans = vbYes Then
                 Call Generatefile()
+                If Not lbFilesWritten Then Exit Sub
                 'Updating the dishonor Cheque
                 Dim larrChequeStatus As New ArrayList
                 With larrChequeStatus
