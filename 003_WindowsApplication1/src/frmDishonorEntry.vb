@@ -13,6 +13,7 @@ Public Class frmDishonorEntry
     Private Property loDataTable As Object
     Dim RegCount As Integer = 0
     Dim TotCount As Integer = 0
+    Dim ExportDone As Boolean = False
 
     Dim obj As New TORVEDOR.clsMasterother
     Dim loldmasterdet As New TORVEDOR.clsLdmasterdetails
@@ -86,6 +87,7 @@ Public Class frmDishonorEntry
     ''' grid.
     ''' </summary>
     Private Sub ExportDishonorXL()
+        ExportDone = False
 
         Try
             Dim strResponse As String
@@ -129,7 +131,7 @@ Public Class frmDishonorEntry
                 Exit Sub
             End If
 
-            Dim loTextFile As New System.IO.StreamWriter(SaveFileDialog1.FileName)
+            Using loTextFile As New System.IO.StreamWriter(SaveFileDialog1.FileName)
 
             Dim strTitle As String = ""
             Dim strOption As String = ""
@@ -177,6 +179,7 @@ Public Class frmDishonorEntry
             Next
             loTextFile.Flush()
             loTextFile.Close()
+            End Using
 
             SaveFileDialog1.FileName = CmbS
             ' A cancel here leaves the first file already written and closed.
@@ -184,7 +187,7 @@ Public Class frmDishonorEntry
                 Exit Sub
             End If
 
-            Dim loTextFile2 As New System.IO.StreamWriter(SaveFileDialog1.FileName)
+            Using loTextFile2 As New System.IO.StreamWriter(SaveFileDialog1.FileName)
             For i As Integer = 0 To ldatatable.Rows.Count - 1
 
                 Descrpn = ldatatable.Rows(i)("sanctionlmt").ToString.Trim
@@ -226,6 +229,8 @@ Public Class frmDishonorEntry
             Next
             loTextFile2.Flush()
             loTextFile2.Close()
+            End Using
+            ExportDone = True
         Catch ex As Exception
             Call ShowErrors(ex, Nothing)
         End Try
@@ -266,6 +271,7 @@ Public Class frmDishonorEntry
             ' DialogResult.Yes and vbYes share the value 6. No and Cancel both do nothing.
             If ans = vbYes Then
                 ExportDishonorXL()
+                If Not ExportDone Then Exit Sub
                 Dim alParm As New ArrayList
                 'DMS_dishonorInsert
                 With alParm
@@ -273,9 +279,7 @@ Public Class frmDishonorEntry
                     .Add("@dishdesc|C|0|" & leOption.Text.Trim)
                     .Add("@firmid|C|0|" & lefirm.EditValue.Trim)
                 End With
-                ' This insert runs whenever the user answered Yes, even if a save dialog was
-                ' cancelled or the export failed, because ExportDishonorXL handles both inside
-                ' itself and returns normally.
+                ' This insert runs only when ExportDishonorXL wrote and closed both files.
                 Dim strResponse As String = CStr(ExecFunctionScaler("dbsp_RunExecuteNonQuery", alParm, gsDmsServer, gsDmsDatabase, gsDmsLogin(0), 1))
                 ' The first two characters of the reply are a status code and the rest is the
                 ' message, so the reply must hold at least two characters.
