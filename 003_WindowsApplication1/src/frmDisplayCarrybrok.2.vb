@@ -18,11 +18,11 @@ Partial Public Class frmDisplayCarrybrok
         End Get
         Set(value As Object)
             If value.Equals(True) Then
-                mIsDefault = ""
+                mIsDefault = "Y"
             ElseIf value.Equals("") Then
                 mIsDefault = True
             ElseIf value.Equals(False) Then
-                mIsDefault = ""
+                mIsDefault = "N"
             ElseIf value.Equals("") Then
                 mIsDefault = False
             End If
