@@ -19,7 +19,7 @@ Partial Public Class frmDisplayCarrybrok
         Dim row As DataRow = GrVWAllData.GetFocusedDataRow
         Dim mRowId As String = row(mColRowID).ToString
         Dim mPk As String = row(mColPK).ToString
-        FindIndex(String.Format(mColRowID + clsResourceManager.SearchText + "'{0}'", mPk), mRowId, True, True)
+        FindIndex(String.Format(mColPK + clsResourceManager.SearchText + "'{0}'", mPk), mRowId, True, True)
     End Sub
 
     Public Overrides Sub FillDNFillDisplay()
@@ -241,7 +241,7 @@ Partial Public Class frmDisplayCarrybrok
             .Add(mSpCglmtStart + getCheckList())
 
 
-            .Add(mSpLoginname + mFincurrent)
+            .Add(mSpLoginname + mLoginname)
             .Add(mSpMackingDate + mSysDate)
         End With
         Dim dt As Object = mSqlFinal(mColRetstring, arl, mSysDate, mLoginname, mSessionInfo(0), 1)
