@@ -567,9 +567,9 @@ Public Class frmDisplayCarrybrok
         Dim lcReturnMsg As String = String.Empty
         If CallProcedure(lcReturnMsg) Then
             CommonAfterOperation(grVwFirmDetails)
-        End If
-        If Not lcReturnMsg.Equals(String.Empty) Then
-            ZensatroShowMessage(lcReturnMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
+            If Not lcReturnMsg.Equals(String.Empty) Then
+                ZensatroShowMessage(lcReturnMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
+            End If
         End If
 
     End Sub
