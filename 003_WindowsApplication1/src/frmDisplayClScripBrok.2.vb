@@ -213,6 +213,7 @@ Partial Public Class frmDisplayClScripBrok
         ElseIf ctxtScripCode.ContainsFocus Then
             objBaseValidateOperations.ScripSearch(ctxtScripCode.Text, ctxtScripName.Text, Me.ctxtScripCode)
         End If
+        objfrmCommonSearch.Dispose()
     End Sub
 
     Private Sub SearchOnF2ClientCode(objfrmCommonSearch As frmCommonSearch)
