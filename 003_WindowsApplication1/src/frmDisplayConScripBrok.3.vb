@@ -25,7 +25,7 @@ Partial Public Class frmDisplayConScripBrok
         ' The browse result is one delimited string; the second field is placed into the where
         ' clause and the first is passed to FindIndex.
         Dim retValues As String() = Split(frmBrwBrok.pcBrowRetString, getRes(4386), -1, CompareMethod.Text)
-        If retValues.Count > 0 Then
+        If retValues.Count > 1 Then
             Dim sqlwhere As String = getRes(4389) & retValues(1) & getRes(4414)
             FindIndex(sqlwhere, retValues(0), True, False)
         End If
