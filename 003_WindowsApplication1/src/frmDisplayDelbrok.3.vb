@@ -39,7 +39,7 @@ Partial Public Class frmDisplayDelbrok
         larrTemp.Add("Where cmm155_t_firm='" & CStr(Firms).Replace("'", "''"))
         larrTemp.Add("' and cmm155_t_actcode='" & CStr(MainModule.gcActCode).Replace("'", "''"))
         larrTemp.Add("' and cmm155_c_cucat='" & CStr(mCucat).Replace("'", "''"))
-        larrTemp.Add("' and (cmm155_c_delbrok ='" & ctxtBrokCode.Text.ToString.Trim.Replace("'", "''"))
+        larrTemp.Add("' and cmm155_c_delbrok ='" & ctxtBrokCode.Text.ToString.Trim.Replace("'", "''"))
 
         larrTemp.Add("' and cmm155_t_desc='" & ctxtBrokDesc.Text.ToString.Trim.Replace("'", "''"))
         IsDefault = (chkIsBrokDefault.Checked)
@@ -57,12 +57,12 @@ Partial Public Class frmDisplayDelbrok
 
         Dim lnCount As Object = GetValue("cmm155_delbrok", larrTemp, gcCompCode, _
                                 gcSessionId, gcDbNames(0), 1)
-        If lnCount.Item(0, 2) = "True" Then
+        If Mid(lnCount, 1, 4) = "True" Then
             Dim lcSplit() As String = Split(lnCount, vbCrLf, , CompareMethod.Text)
             lcErrStr = lcSplit(1).Trim
         ElseIf lnCount.Contains("ERROR") Then
             Dim lcSplit() As String = lnCount.Split("~")
-            lcErrStr = lcSplit(0).Substring(lcSplit(0).IndexOf("MESSAGE") + 6)
+            lcErrStr = lcSplit(0).Substring(lcSplit(0).IndexOf("MESSAGE") + "MESSAGE".Length)
             ld_MsgBox(lcErrStr, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
             Return False
         Else
@@ -281,13 +281,13 @@ Partial Public Class frmDisplayDelbrok
             ' Option Compare Text makes these name matches case-insensitive, so "CHKCBOEDITFIRMNO"
             ' matches chkCboEditFirmNo.
             Select Case Sender.name
-                Case "txtBrokCode"
+                Case "ctxtBrokCode"
                     Help.ShowHelp(Me, Application.StartupPath & "\Help.chm", HelpNavigator.TopicId, "txtBrokCode_del_brok.html")
 
-                Case "txtBrokDesc"
+                Case "ctxtBrokDesc"
                     Help.ShowHelp(Me, Application.StartupPath & "\Help.chm", HelpNavigator.TopicId, "Brok_Description_del_brok.html")
 
-                Case "cbChkIsBrokDefault"
+                Case "chkIsBrokDefault"
                     Help.ShowHelp(Me, Application.StartupPath & "\Help.chm", HelpNavigator.TopicId, "IS_DEFAULT_del_brok.html")
 
                 Case "CHKCBOEDITFIRMNO"
