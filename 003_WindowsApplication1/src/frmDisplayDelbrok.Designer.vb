@@ -493,9 +493,9 @@ Partial Class frmDisplayDelbrok
         '
         Me.SimpleLabelItem6.AllowHotTrack = False
         Me.SimpleLabelItem6.CustomizationFormText = "Checker"
-        Me.SimpleLabelItem6.Location = New System.Drawing.Point(0, 52)
+        Me.SimpleLabelItem6.Location = New System.Drawing.Point(0, 26)
         Me.SimpleLabelItem6.Name = "SimpleLabelItem6"
-        Me.SimpleLabelItem6.Size = New System.Drawing.Size(103, 20)
+        Me.SimpleLabelItem6.Size = New System.Drawing.Size(103, 26)
         Me.SimpleLabelItem6.Text = "Checker"
         Me.SimpleLabelItem6.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
         Me.SimpleLabelItem6.TextSize = New System.Drawing.Size(44, 16)
@@ -514,9 +514,9 @@ Partial Class frmDisplayDelbrok
         '
         Me.SimpleLabelItem5.AllowHotTrack = False
         Me.SimpleLabelItem5.CustomizationFormText = "Last Status"
-        Me.SimpleLabelItem5.Location = New System.Drawing.Point(0, 26)
+        Me.SimpleLabelItem5.Location = New System.Drawing.Point(0, 52)
         Me.SimpleLabelItem5.Name = "SimpleLabelItem5"
-        Me.SimpleLabelItem5.Size = New System.Drawing.Size(103, 26)
+        Me.SimpleLabelItem5.Size = New System.Drawing.Size(103, 20)
         Me.SimpleLabelItem5.Text = "Last Status"
         Me.SimpleLabelItem5.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
         Me.SimpleLabelItem5.TextSize = New System.Drawing.Size(53, 16)
