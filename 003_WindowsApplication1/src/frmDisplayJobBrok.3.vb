@@ -50,9 +50,10 @@ Partial Public Class frmDisplayJobBrok
         Dim lsJobBrokResNo As String
         Dim lsFindColumn As String
 
-        ' Expects a focused data row. GetFocusedDataRow returns Nothing when no data row has
-        ' focus.
+        ' GetFocusedDataRow returns Nothing when no data row has focus (an empty grid or a
+        ' group row); then there is nothing to find.
         drFocusedRow = Me.grVWAllData.GetFocusedDataRow
+        If drFocusedRow Is Nothing Then Exit Sub
         lsJobBrokResNo = drFocusedRow("").ToString
         lsFindColumn = drFocusedRow("").ToString
         ' The slab number is placed in the filter without quotes, so it must be numeric text.
