@@ -373,7 +373,7 @@ Partial Public Class frmDisplayJobBrok
         If lcSplitText.Count <= 1 Then Exit Sub
 
         ' The code becomes a quoted literal after JobBrokCodePreWhere, with quotes doubled.
-        Dim lcWhereclouse As String = LDConst.JobBrokCodePreWhere & lcSplitText(1).Replace("'", "''") & ""
+        Dim lcWhereclouse As String = LDConst.JobBrokCodePreWhere & lcSplitText(1).Replace("'", "''") & "'"
 
         FindIndex(lcWhereclouse, lcSplitText(0), True, False)
 
