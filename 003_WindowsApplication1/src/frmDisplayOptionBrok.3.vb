@@ -30,7 +30,7 @@ Partial Public Class frmDisplayOptionBrok
         Dim mCucat, mcFirmNo As String
         mCucat = mbrow(clsDisplayOptionBroker.colCucat).ToString
         mcFirmNo = mbrow(clsDisplayOptionBroker.colFirmNo).ToString
-        FindIndex(String.Format(clsDisplayOptionBroker.ColCucat & "={0}", mcFirmNo), mCucat, True, True)
+        FindIndex(String.Format(clsDisplayOptionBroker.colFirmNo & "={0}", mcFirmNo), mCucat, True, True)
     End Sub
 
     Public Overrides Sub FillDNFillDisplay()
