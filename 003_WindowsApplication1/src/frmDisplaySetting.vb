@@ -191,21 +191,21 @@ Public Class frmDisplaySetting
 
 
             If strBackOfficeRight = "Y" Then
-                Me.tpLdNsdl.Enabled = True
+                Me.tpLdBackOffice.Enabled = True
             Else
-                Me.tpLdNsdl.Enabled = False
+                Me.tpLdBackOffice.Enabled = False
             End If
             If strCdslRight = "Y" Then
-                Me.tpLdNsdl.Enabled = True
+                Me.tpLdCdsl.Enabled = True
             Else
-                Me.tpLdNsdl.Enabled = False
+                Me.tpLdCdsl.Enabled = False
             End If
 
 
             If strNsdlRight = "Y" Then
-                Me.tpLdNsdl.Enabled = True
+                Me.XtraTabPage3.Enabled = True
             Else
-                Me.tpLdNsdl.Enabled = True
+                Me.XtraTabPage3.Enabled = False
             End If
 
             strAllQry = ""
@@ -548,15 +548,21 @@ Public Class frmDisplaySetting
                 loadDisplaySetting()
 
             ElseIf strResult = 2 Then
-                For lngRow As Long = 0 To objtblLdBackOfficeNew.Rows.Count - 1
-                    objtblLdBackOfficeNew.Rows(lngRow)("IsVisible") = 0
-                Next
-                For lngRow As Long = 0 To objtblLDCDSLNew.Rows.Count - 1
-                    objtblLDCDSLNew.Rows(lngRow)("IsVisible") = 0
-                Next
-                For lngRow As Long = 0 To objtblNSDLNew.Rows.Count - 1
-                    objtblNSDLNew.Rows(lngRow)("IsVisible") = 0
-                Next
+                If objtblLdBackOfficeNew IsNot Nothing Then
+                    For lngRow As Long = 0 To objtblLdBackOfficeNew.Rows.Count - 1
+                        objtblLdBackOfficeNew.Rows(lngRow)("IsVisible") = 0
+                    Next
+                End If
+                If objtblLDCDSLNew IsNot Nothing Then
+                    For lngRow As Long = 0 To objtblLDCDSLNew.Rows.Count - 1
+                        objtblLDCDSLNew.Rows(lngRow)("IsVisible") = 0
+                    Next
+                End If
+                If objtblNSDLNew IsNot Nothing Then
+                    For lngRow As Long = 0 To objtblNSDLNew.Rows.Count - 1
+                        objtblNSDLNew.Rows(lngRow)("IsVisible") = 0
+                    Next
+                End If
             End If
 
         Catch exp As Exception
@@ -606,6 +612,7 @@ Public Class frmDisplaySetting
                 End If
             End If
 
+            If ldtmdbdata Is Nothing Then ldtmdbdata = New DataTable
             objtblLdBackOffice = New DataTable
             With objtblLdBackOffice
                 .Columns.Add("chID", GetType(Integer))
@@ -716,6 +723,7 @@ Public Class frmDisplaySetting
                 End If
             End If
 
+            If ldtCdslData Is Nothing Then ldtCdslData = New DataTable
             objtblLDCDSL = New DataTable
             With objtblLDCDSL
                 .Columns.Add("chID", GetType(Integer))
@@ -804,6 +812,7 @@ Public Class frmDisplaySetting
                 End If
             End If
 
+            If ldtNsdlData Is Nothing Then ldtNsdlData = New DataTable
             objtblLdNsdl = New DataTable
             With objtblLdNsdl
                 .Columns.Add("chID", GetType(Integer))
