@@ -233,7 +233,7 @@ Partial Public Class frmDisplayTerminalBrok
             outErrorMesg = lcResult(1).Trim
         ElseIf rData.Contains("ORA-") Then
             Dim lcResult As String() = rData.Split("")
-            outErrorMesg = lcResult(0).Substring(lcResult(0).IndexOf("ORA-") + 6)
+            outErrorMesg = lcResult(0).Substring(lcResult(0).IndexOf("ORA-") + 11)
             Dim lbErr As DialogResult = CustomMesgBox(outErrorMesg, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
             Return False
         Else
