@@ -85,9 +85,9 @@ ClearCheckedListBox:
         Try
             Dim nCnt As Integer = 0
             If Not pFirmNo Is Nothing Then
-                ' Takes the first row whose broker value contains pFirmNo as a substring. With no
+                ' Takes the first row whose firm value equals pFirmNo. With no
                 ' match, nCnt stays 0 and the first row is shown.
-                Dim results = lcRecordSet.Rows.Cast(Of Object)().Where(Function(R) R(DBTBFLD_BROK).ToString().Contains(pFirmNo)).Select(Function(R) R).ToList
+                Dim results = lcRecordSet.Rows.Cast(Of Object)().Where(Function(R) R(DBTBFLD_FIRM).ToString().Trim() = pFirmNo.Trim()).Select(Function(R) R).ToList
                 If results.Count > 0 Then nCnt = lcRecordSet.Rows.IndexOf(results(0))
             End If
 
