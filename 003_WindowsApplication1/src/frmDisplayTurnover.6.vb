@@ -106,6 +106,7 @@ Partial Public Class frmDisplayTurnover
             .ShowDialog(Me)
         End With
         Dim RetArr As String() = Split(frmCmnSearch.pcSearchRetString, pcTagSplit)
+        frmCmnSearch.Dispose()
         ' The return string holds the key, then the firm number. A cancelled search gives fewer
         ' than two parts, so no record is selected.
         If RetArr.Count > 1 Then
@@ -126,10 +127,12 @@ Partial Public Class frmDisplayTurnover
             .ShowDialog(Me)
             ' Nothing here means the browse was closed without picking a record.
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Return
             End If
         End With
         Dim RetArr As String() = Split(frmCmnBrowse.pcBrowRetString, pcTagSplit)
+        frmCmnBrowse.Dispose()
         If RetArr.Count > 1 Then
             Dim SearchStr As String = " FirmNo='" + RetArr(1) + "'"
             FindIndex(SearchStr, RetArr(0), True, True)
