@@ -318,7 +318,7 @@ Partial Class frmDisplayTurnover
         Me.dtxtFreeDelivery.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
         Me.dtxtFreeDelivery.Name = "dtxtFreeDelivery"
         Me.dtxtFreeDelivery.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.dtxtFreeDelivery.Properties.Mask.EditMask = "CurrentBatch"
+        Me.dtxtFreeDelivery.Properties.Mask.EditMask = "01c4"
         Me.dtxtFreeDelivery.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.dtxtFreeDelivery.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.dtxtFreeDelivery.Size = New System.Drawing.Size(153, 22)
