@@ -177,7 +177,7 @@ Partial Public Class frmDisplayConScripBrok
                  (grVwConScripbrokslab.GetRowCellValue(i, "oddst")).ToString.Trim & Chr(15) &
                  (grVwConScripbrokslab.GetRowCellValue(i, "oddtc")).ToString.Trim & Chr(15) &
                   (grVwConScripbrokslab.GetRowCellValue(i, "sterling")).ToString.Trim & Chr(15) &
-                      (grVwConScripbrokslab.GetRowCellValue(i, "MemBroWith")).ToString.Trim &
+                      (grVwConScripbrokslab.GetRowCellValue(i, "MemBroWith")).ToString.Trim & Chr(15) &
                    (grVwConScripbrokslab.GetRowCellValue(i, "sterlingtax")).ToString.Trim & Chr(15) &
                    (grVwConScripbrokslab.GetRowCellValue(i, "Charge1")).ToString.Trim & Chr(15) &
                    (grVwConScripbrokslab.GetRowCellValue(i, "Charge2")).ToString.Trim & Chr(15) &
