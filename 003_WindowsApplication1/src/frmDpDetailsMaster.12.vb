@@ -80,6 +80,7 @@ Partial Public Class frmDpDetailsMaster
                     ' Only the box text is trimmed in this comparison.
                     If ctxtdpcode.Text.Trim <> cdtpurr.Rows(0)("DPDOC_NUMBER").ToString Or ctxtdpid.Text.Trim <> cdtpurr.Rows(0)("DPDOC_ID").ToString Then
                         With grVwdpdetails
+                            tintcount = .RowCount
                             .AddNewRow()
                             ' Cells are written by handle tintcount, so the row just added must
                             ' take that handle.
@@ -139,6 +140,7 @@ Partial Public Class frmDpDetailsMaster
 
                     If ctxtdpcode.Text.Trim <> cdtpurr.Rows(0)("DPDOCJ_CODE").ToString Or ctxtdpid.Text.Trim <> cdtpurr.Rows(0)("DPDOCJ_ID").ToString Then
                         With grVwdpdetails
+                            tintcount = .RowCount
                             .AddNewRow()
                             ' Unlike the first block, the code and id are stored untrimmed here.
                             ' Only the lookup gets the trimmed values.
@@ -184,6 +186,7 @@ Partial Public Class frmDpDetailsMaster
 
                     If ctxtdpcode.Text.Trim <> cdtpurr.Rows(0)("SPOWDCUST_DOCCODE").ToString Or ctxtdpid.Text.Trim <> cdtpurr.Rows(0)("SPOWDCUST_DOC_ID").ToString Then
                         With grVwdpdetails
+                            tintcount = .RowCount
                             .AddNewRow()
                             .SetRowCellValue(tintcount, "DP_CODE", cdtpurr.Rows(0)("SPOWDCUST_DOCCODE").ToString)
                             .SetRowCellValue(tintcount, "DP_ID", cdtpurr.Rows(0)("SPOWDCUST_DOC_ID").ToString)
