@@ -265,16 +265,6 @@ Partial Public Class frmDpDetailsMaster
                             grdpdetails.Columns(colInstChrgTxt).OptionsColumn.AllowEdit = True
                         End If
 
-                    ElseIf e.FocusedColumn.FieldName = colAdminType Then
-                        If grdpdetails.GetRowCellValue(grdpdetails.FocusedRowHandle, colAdminType).ToString.Trim = "" Then
-                            grdpdetails.SetRowCellValue(grdpdetails.FocusedRowHandle, colAdminType, "NO")
-                        End If
-
-                    ElseIf e.FocusedColumn.FieldName = colAdminChrgText Then
-                        If grdpdetails.GetRowCellValue(grdpdetails.FocusedRowHandle, colAdminChrgText).ToString.Trim = "" Then
-                            grdpdetails.SetRowCellValue(grdpdetails.FocusedRowHandle, colAdminChrgText, "NO")
-                        End If
-
                     ElseIf e.PrevFocusedColumn.FieldName = colNotDPLimit Then
                         ' Setting this limit to "YES" turns the four limit flags on. In "Accounts
                         ' Minor" the range column ends up not editable whatever IsIntervalUsed
@@ -350,6 +340,13 @@ Partial Public Class frmDpDetailsMaster
                                 End If
                             Next
                         End With
+                    End If
+
+                    ' Entering an admin column fills a blank cell with "NO", whichever column was left.
+                    If e.FocusedColumn.FieldName = colAdminType AndAlso grdpdetails.GetRowCellValue(grdpdetails.FocusedRowHandle, colAdminType).ToString.Trim = "" Then
+                        grdpdetails.SetRowCellValue(grdpdetails.FocusedRowHandle, colAdminType, "NO")
+                    ElseIf e.FocusedColumn.FieldName = colAdminChrgText AndAlso grdpdetails.GetRowCellValue(grdpdetails.FocusedRowHandle, colAdminChrgText).ToString.Trim = "" Then
+                        grdpdetails.SetRowCellValue(grdpdetails.FocusedRowHandle, colAdminChrgText, "NO")
                     End If
 
                     ' Runs after any branch that did not exit early. Recovery from the debit
