@@ -132,6 +132,8 @@ Partial Public Class frmDpDetailsMaster
             frm.Close()
         Catch ex As Exception
             WriteErrorLog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
