@@ -55,6 +55,8 @@ Partial Public Class frmDpDetailsMaster
 
         Catch exp As Exception
 
+            WaitForm.Instance("", Nothing) = False
+
             GlobalVariables.FormatErrorMessage(exp, Me)
 
         End Try
@@ -74,6 +76,8 @@ Partial Public Class frmDpDetailsMaster
         Dim cSQLCaller As String
 
         Try
+
+            grVwdpdetails.CloseEditor()
 
             With grVwdpdetails
 
