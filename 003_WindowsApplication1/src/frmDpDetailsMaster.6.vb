@@ -41,7 +41,7 @@ Partial Public Class frmDpDetailsMaster
 
             ' Passing False overwrites any existing file; Encoding.Default is the system ANSI code
             ' page.
-            Dim writer As New System.IO.StreamWriter(AppBasePath + filePath, False, System.Text.Encoding.Default)
+            Using writer As New System.IO.StreamWriter(AppBasePath + filePath, False, System.Text.Encoding.Default)
             Dim view = Me.grVwdpdetails
             Dim idx As Integer
             For idx = 0 To view.RowCount - 1
@@ -89,7 +89,7 @@ Partial Public Class frmDpDetailsMaster
                 ca3aeba3de055d73033b979d65f728797 &= IIf(view.GetRowCellValue(idx, "IsStriking").ToString = "True", "1", "0") + Chr(44)
                 ca3aeba3de055d73033b979d65f728797 &= IIf(view.GetRowCellValue(idx, "IsActualTrader").ToString = "True", "1", "0") + Chr(44)
                 ca3aeba3de055d73033b979d65f728797 += view.GetRowCellValue(idx, "PhoneNumber").ToString + Chr(44)
-                ca3aeba3de055d73033b979d65f728797 &= IIf(view.GetRowCellValue(idx, "EmailAddress").ToString = "True", "1", "0") + Chr(44)
+                ca3aeba3de055d73033b979d65f728797 += view.GetRowCellValue(idx, "EmailAddress").ToString + Chr(44)
                 ca3aeba3de055d73033b979d65f728797 += view.GetRowCellValue(idx, "Address1").ToString + Chr(44)
                 ca3aeba3de055d73033b979d65f728797 &= view.GetRowCellValue(idx, "Address2") + Chr(44)
                 writer.WriteLine(ca3aeba3de055d73033b979d65f728797)
@@ -97,7 +97,7 @@ Partial Public Class frmDpDetailsMaster
             view = Nothing
             ' A single "~" line follows the last account line.
             writer.WriteLine("~")
-            writer.Close()
+            End Using
         Catch ex As Exception
             HandleException(ex, Me)
         End Try
