@@ -166,9 +166,9 @@ Partial Public Class frmDpDetailsMaster
                     If ctxtdpid.Text.Trim = "" Then
                         ctxtdpid.Text = dttmprev.Rows(0)("lndpid").ToString.Trim()
                     End If
-                    ' IIf evaluates both arms even for a DBNull value. PadRight(5) keeps
-                    ' Substring(0, 5) from throwing on short values, e.g. "12" becomes "12   ".
-                    If IIf(IsDBNull(dttmprev.Rows(0)("ldBeneficiaryAC")), "00000", dttmprev.Rows(0)("ldBeneficiaryAC").ToString.PadRight(5).Substring(0, 5)) <> "" Then
+                    ' A null or blank beneficiary account here leaves the text from the first
+                    ' query in place.
+                    If dttmprev.Rows(0)("ldBeneficiaryAC").ToString.Trim <> "" Then
                         ctxtbeneficiaryac.Text = dttmprev.Rows(0)("ldBeneficiaryAC").ToString.Trim()
                     End If
 
