@@ -288,6 +288,8 @@ Partial Public Class frmDpDetailsMaster
             End If
         Catch ex As Exception
             getExceptionAction(ex, Nothing)
+        Finally
+            objfrmsearchhelepr.Dispose()
         End Try
     End Sub
 
