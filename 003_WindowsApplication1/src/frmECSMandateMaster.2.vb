@@ -62,6 +62,8 @@ Partial Public Class frmECSMandateMaster
 #Region "INITIALIZE"
     Public Sub New()
 
+        InitializeComponent()
+
         ' Each default date is stored as text in clsConstants.dateFormat1, so anything parsing
         ' these fields back must use that same format. For example, opened on the 10th, the
         ' mandate date is the 11th, the creation date the 10th and the expiry the 12th.
