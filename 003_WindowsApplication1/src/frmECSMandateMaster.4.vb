@@ -59,10 +59,10 @@ Partial Public Class frmECSMandateMaster
             Decsmandatetodate.DateTime = DateTime.Now.AddDays(2).ToString("dd-MMM-yyyy")
 
             If Chkuntilcancel.Checked = True Then
-                Decsmandatefromdate.DateTime = "9999-12-31"
-                Decsmandatefromdate.Enabled = False
+                Decsmandatetodate.DateTime = "9999-12-31"
+                Decsmandatetodate.Enabled = False
             Else
-                Decsmandatefromdate.Enabled = True
+                Decsmandatetodate.Enabled = True
                 Decsmandatetodate.DateTime = DateTime.Now.AddDays(2).ToString("dd-MMM-yyyy")
             End If
 
@@ -246,6 +246,7 @@ Partial Public Class frmECSMandateMaster
                 If Cmbdptype.Text = String.Empty Then
                     Dim ldlgres As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Select DP Type", gstrCaption & Me.Text, MessageBoxButtons.OK)
                     Cmbdptype.Focus()
+                    Exit Sub
                 ElseIf Leboid.Text.ToString.Trim = "" Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Enter BO ID", gstrCaption & Me.Text, MessageBoxButtons.OK)
                     Leboid.Focus()
