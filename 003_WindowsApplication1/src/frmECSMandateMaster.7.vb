@@ -70,7 +70,7 @@ Partial Public Class frmECSMandateMaster
             Dim strquery1 As String = ""
             flag = ""
             strquery = ""
-            strquery1 = BOVAR.getECSMandate(mf.AppLevel, 11, "", Leboid.EditValue.Trim, mf.ClientID)
+            strquery1 = BOVAR.getECSMandate(mf.AppLevel, 11, "", Convert.ToString(Leboid.EditValue).Trim, mf.ClientID)
             dt = objData.GetQueryDetails(strquery1, mf.ConnectionString, mf.ProviderName, mf.SchemaNames(0), flag, mf.ClientID)
             If dt IsNot Nothing Then
                 If dt.Rows.Count > 0 Then
