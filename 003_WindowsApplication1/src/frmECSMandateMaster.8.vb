@@ -38,11 +38,12 @@ Partial Public Class frmECSMandateMaster
                 ' If FillData returns Nothing, this existence check is skipped and the mandate
                 ' check below still runs.
                 If dtOID IsNot Nothing Then
-                    ' An unknown code shows a message and returns focus, but e.Cancel is not set,
+                    ' An unknown code shows a message, returns focus and sets e.Cancel,
                     ' so the mandate check below never runs for it.
                     If dtOID.Rows.Count = 0 Then
                         Dim dresultOID As DialogResult = XtraMessageBox.Show(ApplicationMessages.MSG_INVALID_OID, gGREETING & Text, MessageBoxButtons.OK)
                         Dim blnVS As Boolean = Leboid.Focus()
+                        e.Cancel = True
                         Exit Sub
                     End If
 
@@ -175,17 +176,18 @@ Partial Public Class frmECSMandateMaster
                         If Ctxtbankname.Text.Trim() = "" Then
                             Ctxtbankname.Text = strArr(0).ToString().PadRight(30)
                         End If
-                        ' Here the branch is filled only when the name is 30 characters or shorter
-                        ' and the branch field is empty.
-                        If Ctxtbankbranchname.Text.Trim() = "" Then
-                            Ctxtbankbranchname.Text = strArr(2).ToString().Trim()
-                        End If
+                    End If
+                    ' Here the branch is filled only when the branch field is empty.
+                    If Ctxtbankbranchname.Text.Trim() = "" Then
+                        Ctxtbankbranchname.Text = strArr(2).ToString().Trim()
                     End If
 
                 End If
             End If
         Catch ex As Exception
             ErrorHandlerSave(ex, Nothing)
+        Finally
+            objSearchCommon.Dispose()
         End Try
     End Sub
 
@@ -258,6 +260,8 @@ Partial Public Class frmECSMandateMaster
 
         Catch ex As Exception
             ErrorHandlerSave(ex, Nothing)
+        Finally
+            objSearchCommon.Dispose()
         End Try
     End Sub
 
@@ -293,6 +297,8 @@ Partial Public Class frmECSMandateMaster
             End If
         Catch ex As Exception
             ErrorHandlerSave(ex, Nothing)
+        Finally
+            objSearchCommon.Dispose()
         End Try
     End Sub
 
