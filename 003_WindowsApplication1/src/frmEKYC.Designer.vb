@@ -178,7 +178,7 @@ Partial Class frmEKYC
         '
         'ctxtTotalSuccessCount
         '
-        Me.ctxtTotalSuccessCount.Location = New System.Drawing.Point(73, 28)
+        Me.ctxtTotalSuccessCount.Location = New System.Drawing.Point(247, 28)
         Me.ctxtTotalSuccessCount.Name = "ctxtTotalSuccessCount"
         Me.ctxtTotalSuccessCount.Properties.ReadOnly = True
         Me.ctxtTotalSuccessCount.Size = New System.Drawing.Size(108, 22)
@@ -214,7 +214,7 @@ Partial Class frmEKYC
         '
         'ctxtTotalPendingCount
         '
-        Me.ctxtTotalPendingCount.Location = New System.Drawing.Point(247, 28)
+        Me.ctxtTotalPendingCount.Location = New System.Drawing.Point(73, 28)
         Me.ctxtTotalPendingCount.Name = "ctxtTotalPendingCount"
         Me.ctxtTotalPendingCount.Properties.ReadOnly = True
         Me.ctxtTotalPendingCount.Size = New System.Drawing.Size(108, 22)
