@@ -123,8 +123,10 @@ Public Class frmEKYC
                     opencon(False, "Get Count")
                 End If
 
-                ' With no rows the grid keeps its previous data and layout, but the totals below
-                ' are still refreshed.
+                ' With no rows the grid is cleared, but the totals below are still refreshed.
+                If dtsearch Is Nothing OrElse dtsearch.Rows.Count = 0 Then
+                    GrConMain.DataSource = Nothing
+                End If
                 If Not dtsearch Is Nothing Then
                     If dtsearch.Rows.Count > 0 Then
                         ' Captions are set on the DataTable before binding so the generated grid
@@ -294,7 +296,7 @@ Public Class frmEKYC
                 For Each Fm In frmMDI.MdiChildren
                     ' Matches the "a" suffix given to verification window captions on
                     ' double-click.
-                    If Fm.Text.Contains("a") Then
+                    If TypeOf Fm Is frmEKYCVerification AndAlso Fm.Text.EndsWith("a") Then
                         GC.Collect()
                         GC.SuppressFinalize(Me)
                         Me.Dispose(True)
@@ -312,6 +314,7 @@ Public Class frmEKYC
     Private Sub GrVwMain_DoubleClick(sender As Object, e As EventArgs) Handles GrVwMain.DoubleClick
         Dim lnfocusrowhandle As Integer
         lnfocusrowhandle = GrVwMain.FocusedRowHandle
+        If GrVwMain.GetRowCellValue(lnfocusrowhandle, "clientcode") Is Nothing Then Exit Sub
         WaitForm.Instance("true") = True
         ' mcformcode is Shared, so each double-click overwrites it for every instance of this
         ' form.
@@ -394,7 +397,7 @@ Public Class frmEKYC
                         GrVwMain.Columns(lcFieldName).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
                         GrVwMain.Columns(lcFieldName).DisplayFormat.FormatString = FORMATNOD5
                     Case FlagFxn.FX_DTE
-                        GrVwMain.Columns(lcFieldName).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
+                        GrVwMain.Columns(lcFieldName).UnboundType = DevExpress.Data.UnboundColumnType.DateTime
                     Case FlagFxn.FX_CHR
                         GrVwMain.Columns(lcFieldName).UnboundType = DevExpress.Data.UnboundColumnType.String
                 End Select
