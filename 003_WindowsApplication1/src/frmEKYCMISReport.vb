@@ -197,7 +197,7 @@ Public Class frmEKYCMISReport
                     mdlOraCon.sbReleaseMemory()
                 End If
             End If
-            loDS.Dispose()
+            If loDS IsNot Nothing Then loDS.Dispose()
         Catch ex As Exception
             replaceErrMessage(ex, Me)
         End Try
@@ -226,9 +226,14 @@ Public Class frmEKYCMISReport
         'IF Gridview rowcount is more than 60000, showing Error Message For user.'
         If Me.GrVwMain.RowCount > 60000 Then
             Dim lcFileName As String = fncFileNameWithPath(gcFileName)
+            If lcFileName = "" Then Exit Sub
             Dim lbRes As Boolean = mdlOraCon.fncExportGridViewToExcel(Me.GrVwMain, lcFileName, gcFS)
+            If Not lbRes Then
+                XtraMessageBox.Show(Me, "Export to excel format failed.", gsAppName & " - " & Text, MessageBoxButtons.OK)
+                Exit Sub
+            End If
             Dim lresult As DialogResult
-            lresult = XtraMessageBox.Show(Me, "Please check the file present in the path Application Startup Path\Exports, Rows Exceeds 60000 in gridview, hence exported in excel format.", gsAppName & " - " & Text, MessageBoxButtons.OK)
+            lresult = XtraMessageBox.Show(Me, "Please check the file " & lcFileName & ", Rows Exceeds 60000 in gridview, hence exported in excel format.", gsAppName & " - " & Text, MessageBoxButtons.OK)
         Else
             Dim loDSShow As DataTable
             ' Only the grid's visible columns are sent to the print schema.
@@ -294,12 +299,14 @@ Public Class frmEKYCMISReport
         oLocScreen.ExpressionGridView = Me.GrVwMain
         Dim dResult As DialogResult
         dResult = oLocScreen.ShowDialog(Me)
+        oLocScreen.Dispose()
     End Sub
     Private Sub sbOpenGridOption()
         Dim oLocScreen As New FrmGridOptions
         oLocScreen.Location = New System.Drawing.Point(Me.Location.X + 50, Me.Location.Y + 100)
         oLocScreen.grvOption = Me.GrVwMain
         oLocScreen.ShowDialog(Me)
+        oLocScreen.Dispose()
     End Sub
 
     Private Sub GrConMain_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GrConMain.DoubleClick
@@ -376,7 +383,7 @@ Public Class frmEKYCMISReport
                         Me.GrVwMain.Columns(lcColumnName).DisplayFormat.FormatType = FormatType.Numeric
                         Me.GrVwMain.Columns(lcColumnName).DisplayFormat.FormatString = "{0:c}"
                     Case gcUNBDDATEVALUE
-                        Me.GrVwMain.Columns(lcColumnName).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
+                        Me.GrVwMain.Columns(lcColumnName).UnboundType = DevExpress.Data.UnboundColumnType.DateTime
                     Case gcUNBDTEXT
                         Me.GrVwMain.Columns(lcColumnName).UnboundType = DevExpress.Data.UnboundColumnType.String
                 End Select
@@ -448,7 +455,10 @@ Public Class frmEKYCMISReport
                 Dim lnTypeIdx = aryForUpdateQry.Add("UNBOUND_TYPE=" & lcUnboundType)
                 Dim lnLayoutIdx = aryForUpdateQry.Add("LAYOUT_NAME=" & moShortCutMenu.LayoutName)
                 Dim lnWidthIdx = aryForUpdateQry.Add("COLUMN_WIDTH=" & CStr(Me.GrVwMain.Columns(lcColumnName).Width))
-                Dim lnCriteriaIdx = aryForUpdateQry.Add("CRITERIA_ID=" & loDSForRSCount.Rows(0)("CriteriaId"))
+                Dim lnCriteriaIdx As Integer
+                If loDSForRSCount.Rows.Count > 0 Then
+                    lnCriteriaIdx = aryForUpdateQry.Add("CRITERIA_ID=" & loDSForRSCount.Rows(0)("CriteriaId"))
+                End If
                 Dim lcSavLayOutResult As String = CStr(fncOraSaveRecord("CMT_UNBOUND_COLUMNS", aryForUpdateQry, gcOraUser, gcOraPwd, gcConn(0), 1L))
                 ' On a failed save the layout is not written, so the grid and the stored columns
                 ' stay as they were.
