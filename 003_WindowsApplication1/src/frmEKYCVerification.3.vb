@@ -45,22 +45,22 @@ Partial Public Class frmEKYCVerification
         Dim katakHankyc As New Dictionary(Of String, String)
         katakHankyc.Add("Y", "YES")
         katakHankyc.Add("N", "NO")
-        leKycchange.Properties.DisplayMember = "Valuedesc"
-        leKycchange.Properties.ValueMember = "Valuedesc1"
+        leKycchange.Properties.DisplayMember = "Value"
+        leKycchange.Properties.ValueMember = "Key"
         leKycchange.Properties.DataSource = katakHankyc
 
         Dim katakHankyc1 As New Dictionary(Of String, String)
         katakHankyc1.Add("Y", "YES")
         katakHankyc1.Add("N", "NO")
-        lepannamematch.Properties.DisplayMember = "Valuedesc"
-        lepannamematch.Properties.ValueMember = "Valuedesc1"
+        lepannamematch.Properties.DisplayMember = "Value"
+        lepannamematch.Properties.ValueMember = "Key"
         lepannamematch.Properties.DataSource = katakHankyc1
 
         Dim katakHankyc2 As New Dictionary(Of String, String)
         katakHankyc2.Add("Y", "YES")
         katakHankyc2.Add("N", "NO")
-        lepandobmatch.Properties.DisplayMember = "Valuedesc"
-        lepandobmatch.Properties.ValueMember = "Valuedesc1"
+        lepandobmatch.Properties.DisplayMember = "Value"
+        lepandobmatch.Properties.ValueMember = "Key"
         lepandobmatch.Properties.DataSource = katakHankyc2
 
         ' Opened from the data input checklist the action buttons stay. Any other program code
