@@ -165,11 +165,10 @@ Partial Public Class frmEKYCVerification
                 lcClientname = ldtakyc.Rows(0)("cl_name_2").ToString.Trim + " " & ldtakyc.Rows(0)("cl_name_3").ToString.Trim + " " & ldtakyc.Rows(0)("cl_name_4").ToString.Trim
                 ctxtName.Text = lcClientname
                 ctxtMobile.Text = ldtakyc.Rows(0)("mobile").ToString
-                ' date_of_birth goes through CDate without the blank check the later dates get. An
-                ' empty or DBNull value throws here, and HandleError runs. Every control after
-                ' this line, including the nominee, rejection and e-sign parts, is then left
-                ' unfilled. CDate reads the string using the machine's current culture.
-                ddpdateofbirth.DateTime = CDate(ldtakyc.Rows(0)("date_of_birth").ToString())
+                ' A blank or DBNull date_of_birth is skipped, as the later dates are, and the date
+                ' control is not touched. CDate reads the string using the machine's current
+                ' culture.
+                If ldtakyc.Rows(0)("date_of_birth").ToString.Trim <> "" Then ddpdateofbirth.DateTime = CDate(ldtakyc.Rows(0)("date_of_birth").ToString())
                 ctxtemail.Text = ldtakyc.Rows(0)("email_address").ToString()
                 leKycchange.EditValue = ldtakyc.Rows(0)("KycChange").ToString()
                 lepannamematch.EditValue = ldtakyc.Rows(0)("PanNameMatchText").ToString()
@@ -188,7 +187,7 @@ Partial Public Class frmEKYCVerification
                 ctxtClientName.Text = lcClientname
 
                 ''-- Basic detail tab
-                lousrAcEkyckYCcheck.ctxtdateofbirth.DateTime = CDate(ldtakyc.Rows(0)("date_of_birth").ToString())
+                If ldtakyc.Rows(0)("date_of_birth").ToString.Trim <> "" Then lousrAcEkyckYCcheck.ctxtdateofbirth.DateTime = CDate(ldtakyc.Rows(0)("date_of_birth").ToString())
                 lousrAcEkyckYCcheck.ctxtMobieNumber.Text = ldtakyc.Rows(0)("mobile").ToString()
                 lousrAcEkyckYCcheck.ctxtEmailId.Text = ldtakyc.Rows(0)("email_address").ToString()
                 lousrAcEkyckYCcheck.ctxtPanNumber.Text = ldtakyc.Rows(0)("pan_number").ToString()
