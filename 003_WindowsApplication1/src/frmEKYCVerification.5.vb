@@ -74,8 +74,7 @@ Partial Public Class frmEKYCVerification
         Catch ex As Exception
             ' Errors are logged, not rethrown, and the function returns no value, so callers
             ' cannot tell whether the open or close worked.
-            logStraceExceptons(ex.StackTrace, Me)
-            logStraceExceptons(ex.InnerException, Me)
+            logStraceExceptons(ex, Me)
         End Try
     End Function
 
@@ -153,15 +152,16 @@ Partial Public Class frmEKYCVerification
                     End If
                 Next
             End If
-            If dtDocs.Rows.Count > 0 Then dtProfile = dtDocs.Select("DOC_TYPE = 1").CopyToDataTable
+            If dtDocs.Select("DOC_TYPE = 1").Count > 0 Then dtProfile = dtDocs.Select("DOC_TYPE = 1").CopyToDataTable
             If dtProfile.Rows.Count > 0 Then
                 If Not IsDBNull(dtProfile.Rows(0)("DOC_DATA")) Then
                     imgData = CType(dtProfile.Rows(0)("DOC_DATA"), Byte())
                     ms = New System.IO.MemoryStream(imgData)
                     ' The same type 1 bytes feed both the profile picture and the zoomable image.
-                    PictureEditProfile.Image = System.Drawing.Image.FromStream(ms)
+                    PictureEditProfile.Image = New System.Drawing.Bitmap(System.Drawing.Image.FromStream(ms))
+                    ms.Position = 0
                     ctxtDocDescription.Text = dtProfile.Rows(0)("DOC_DESC").ToString.Trim & " - " & dtProfile.Rows(0)("DOC_NAME").ToString.Trim
-                    PctImage.Image = System.Drawing.Image.FromStream(ms)
+                    PctImage.Image = New System.Drawing.Bitmap(System.Drawing.Image.FromStream(ms))
                     ms.Close()
                 Else
                     PictureEditProfile.Image = Nothing
@@ -172,9 +172,8 @@ Partial Public Class frmEKYCVerification
             videoRows = dtDocs.Select("DOC_TYPE = 98")
             If videoRows.Count > 0 Then _dtVideodata = dtDocs.Select("DOC_TYPE = 98").CopyToDataTable
             If dtDocs.Rows.Count > 0 Then
-                Dim otherRows() As DataRow = dtDocs.Select("DOC_TYPE = 2")
-                ' Type 3 rows are copied only when at least one type 2 row exists, because the
-                ' guard checks type 2 alone.
+                Dim otherRows() As DataRow = dtDocs.Select("DOC_TYPE = 2 OR DOC_TYPE = 3")
+                ' Type 2 and type 3 rows are copied when at least one row of either type exists.
                 If otherRows.Count > 0 Then _dtOtherDocpic = dtDocs.Select("DOC_TYPE = 2 OR DOC_TYPE = 3").CopyToDataTable
             Else
                 PictureEditProfile.Image = Nothing
