@@ -67,9 +67,11 @@ Partial Public Class frmEKYCVerification
                 Call XtraMessageBox.Show("No  CRM ID found for this Ekyc. Please try agin later.", xrmColors.XTraMessageBoxCaption)
             Else
                 If response.Substring(0, 2) = "KA" Then
-                    Dim lcSENDADDITIONALINFO As DialogResult = XtraMessageBox.Show("Do you want to send the reject reason to CRM?", xrmColors.XTraMessageBoxCaption)
-                    Dim lcspname As String = mcCRMeKYCApiUrl("7002")
-                    Call sendrejectcase("", lcspname + lcrejectreason3)
+                    Dim lcSENDADDITIONALINFO As DialogResult = XtraMessageBox.Show("Do you want to send the reject reason to CRM?", xrmColors.XTraMessageBoxCaption, MessageBoxButtons.YesNo)
+                    If lcSENDADDITIONALINFO = Windows.Forms.DialogResult.Yes Then
+                        Dim lcspname As String = mcCRMeKYCApiUrl("7002")
+                        Call sendrejectcase("", lcspname + lcrejectreason3)
+                    End If
                 End If
             End If
 
@@ -203,7 +205,9 @@ SQL:        If xrm.READSQL_V2 = "Y" Then
                 ctxtDocDescription.Text = ltimage.Rows(lint)("description").ToString.Trim() & "-" & ltimage.Rows(lint)("Remarks").ToString.Trim()
                 Dim myData As Byte() = ltimage.Rows(lint)("photo")
                 lmstream = New MemoryStream(myData)
+                Dim lmoldimage As Image = PctImage.Image
                 PctImage.Image = Image.FromStream(lmstream)
+                If lmoldimage IsNot Nothing Then lmoldimage.Dispose()
 
                 ' After the last row, lint wraps to 0 so paging cycles.
                 If lint = ltimage.Rows.Count - 1 Then
@@ -234,6 +238,7 @@ SQL:        If xrm.READSQL_V2 = "Y" Then
             ' timer.
             ldclockingtimer.Interval = 2000
 
+            RemoveHandler ldclockingtimer.Tick, AddressOf LoadDetailsTimer
             AddHandler ldclockingtimer.Tick, AddressOf LoadDetailsTimer
 
             ldclockingtimer.Start()
