@@ -57,9 +57,9 @@ Partial Public Class frmEKYCVerification
                 mcSPName = "cms2.usp_ekyc_approve"
                 mcOutPut = NFRControls.DbManagers.Instance.ExecuteScalarParamArray(mcSPName, mcSPArr, NFRControls.Variables.Instance.NumericCurrentSAD, NFRControls.Variables.Instance.NumericCleintConnection, NFRControls.Variables.Instance.ConnectionString(0), 1)
                 mcOutPutArr = Split(mcOutPut, "|", , CompareMethod.Text)
-                If mcOutPut.Substring(0, 2) = "A" Then
+                If mcOutPut.Substring(0, 1) = "A" Then
                     MsgboxApp(mcOutPutArr(1), , MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
-                ElseIf mcOutPut.Substring(0, 2) = "R" Then
+                ElseIf mcOutPut.Substring(0, 1) = "R" Then
                     Dim mcBodyrejected As String
                     mcBodyrejected = getmsgBodies("eKYCrejected")
                     Call EKYCEmailsend("", mcBodyrejected)
@@ -77,6 +77,8 @@ Partial Public Class frmEKYCVerification
             End If
 
         Catch ex As Exception
+            CmdApprove.Enabled = True
+            WaitForm.Instance.Visible = False
             ManageSaveEx(ex, Me)
         End Try
     End Sub
@@ -162,7 +164,7 @@ Partial Public Class frmEKYCVerification
     Private Sub SmsSend()
         Dim request As HttpWebRequest = DirectCast(WebRequest.Create("http://sms.nuvotechnology.com/api/sendhttp.php?authkey=YOUR_AUTH_KEY&mobiles=0000000000&message=Hello&sender=LDCCMC&route=4&country=0"), HttpWebRequest)
         request.Method = "POST"
-        request.ContentType = "application/json"
+        request.ContentType = "application/x-www-form-urlencoded"
         Dim jsonPayload As String = String.Empty
         Dim username As String = String.Empty
         Dim sender As String = String.Empty
@@ -181,10 +183,13 @@ Partial Public Class frmEKYCVerification
         request.ContentLength = byteArray.Length
         request.GetRequestStream().Write(byteArray, 0, byteArray.Length)
         request.GetRequestStream().Close()
-        Dim response As WebResponse = request.GetResponse()
-        Dim responseStream As Stream = response.GetResponseStream()
-        Dim reader As New StreamReader(responseStream, Encoding.UTF8)
-        Dim result As String = reader.ReadToEnd()
+        Using response As WebResponse = request.GetResponse()
+            Using responseStream As Stream = response.GetResponseStream()
+                Using reader As New StreamReader(responseStream, Encoding.UTF8)
+                    Dim result As String = reader.ReadToEnd()
+                End Using
+            End Using
+        End Using
 
     End Sub
 
@@ -206,17 +211,19 @@ Partial Public Class frmEKYCVerification
 
             If ServerT = "IEYMAIL" Then
 
-                Dim SmtpMailION As New System.Net.Mail.SmtpClient
-                SmtpMailION.Credentials = New System.Net.NetworkCredential(SmtpServerG, SmtpServerPwdG)
-                SmtpMailION.Host = MailHostG
-                SmtpMailION.Port = SmptPortG
-                SmtpMailION.EnableSsl = SmtpsslG
-                Dim mcsndmailmsg As New MailMessage()
-                mcsndmailmsg.From = New MailAddress(FromEmailIdG)
-                mcsndmailmsg.[To].Add(New MailAddress(mcEmailTo))
-                mcsndmailmsg.Subject = mcEmailSubject
-                mcsndmailmsg.Body = mcEmailBody
-                SmtpMailION.Send(mcsndmailmsg)
+                Using SmtpMailION As New System.Net.Mail.SmtpClient
+                    SmtpMailION.Credentials = New System.Net.NetworkCredential(SmtpServerG, SmtpServerPwdG)
+                    SmtpMailION.Host = MailHostG
+                    SmtpMailION.Port = SmptPortG
+                    SmtpMailION.EnableSsl = SmtpsslG
+                    Using mcsndmailmsg As New MailMessage()
+                        mcsndmailmsg.From = New MailAddress(FromEmailIdG)
+                        mcsndmailmsg.[To].Add(New MailAddress(mcEmailTo))
+                        mcsndmailmsg.Subject = mcEmailSubject
+                        mcsndmailmsg.Body = mcEmailBody
+                        SmtpMailION.Send(mcsndmailmsg)
+                    End Using
+                End Using
 
             Else
 
@@ -230,12 +237,14 @@ Partial Public Class frmEKYCVerification
                 objEmail = mcApplication.CreateItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem)
                 objEmail.Subject = mcEmailSubject
                 objEmail.Body = mcEmailBody
+                objEmail.To = mcEmailTo
                 Dim EmailMsg As New MailMessage()
                 EmailMsg.From = New MailAddress(FromEmailIdG)
                 EmailMsg.[To].Add(New MailAddress(mcEmailTo))
 
                 objEmail.Display()
                 objEmail.Save()
+                objEmail.Send()
 
             End If
 
