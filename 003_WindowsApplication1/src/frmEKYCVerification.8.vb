@@ -39,7 +39,9 @@ Partial Public Class frmEKYCVerification
                         ' The stream is left open because GDI+ needs the source stream for as long
                         ' as the image created from it is in use.
                         stream = New MemoryStream(bytes)
+                        img = PctImage.Image
                         PctImage.Image = Image.FromStream(stream)
+                        If img IsNot Nothing Then img.Dispose()
                     End If
                 Next
             ElseIf XtraTabControl1.SelectedTabPage.Name = "TPPerjanjianKredit" Then
@@ -48,7 +50,9 @@ Partial Public Class frmEKYCVerification
                         ctxtDocDescription.Text = Me.dtDocument.Rows(i)("DocName").ToString.Trim + " - " + Me.dtDocument.Rows(i)("FileDescription").ToString.Trim
                         bytes = DirectCast(Me.dtDocument.Rows(i)("FileData"), Byte())
                         stream = New MemoryStream(bytes)
+                        img = PctImage.Image
                         PctImage.Image = Image.FromStream(stream)
+                        If img IsNot Nothing Then img.Dispose()
                     End If
                 Next
             End If
@@ -74,7 +78,9 @@ Partial Public Class frmEKYCVerification
                         ctxtDocDescription.Text = Me.dtDocument.Rows(i)("DocName").ToString.Trim + " - " + Me.dtDocument.Rows(i)("FileDescription").ToString.Trim
                         bytes = DirectCast(Me.dtDocument.Rows(i)("FileData"), Byte())
                         stream = New MemoryStream(bytes)
+                        img = PctImage.Image
                         PctImage.Image = Image.FromStream(stream)
+                        If img IsNot Nothing Then img.Dispose()
                         XtraTabControlDoc.SelectedTabPage = XtraTabPagedoc
                     End If
                 Next
@@ -97,7 +103,9 @@ Partial Public Class frmEKYCVerification
                         ctxtDocDescription.Text = Me.dtDocument.Rows(i)("DocName").ToString.Trim + " - " + Me.dtDocument.Rows(i)("FileDescription").ToString.Trim
                         bytes = DirectCast(Me.dtDocument.Rows(i)("FileData"), Byte())
                         stream = New MemoryStream(bytes)
+                        img = PctImage.Image
                         PctImage.Image = Image.FromStream(stream)
+                        If img IsNot Nothing Then img.Dispose()
                         XtraTabControlDoc.SelectedTabPage = XtraTabPagedoc
                     End If
                 Next
@@ -118,7 +126,9 @@ Partial Public Class frmEKYCVerification
                         ctxtDocDescription.Text = Me.dtDocument.Rows(i)("DocName").ToString.Trim + " - " + Me.dtDocument.Rows(i)("FileDescription").ToString.Trim
                         bytes = DirectCast(Me.dtDocument.Rows(i)("FileData"), Byte())
                         stream = New MemoryStream(bytes)
+                        img = PctImage.Image
                         PctImage.Image = Image.FromStream(stream)
+                        If img IsNot Nothing Then img.Dispose()
                         XtraTabControlDoc.SelectedTabPage = XtraTabPagedoc
                     End If
                 Next
@@ -141,13 +151,17 @@ Partial Public Class frmEKYCVerification
                         ctxtDocDescription.Text = Me.dtDocument.Rows(i)("DocName").ToString.Trim + " - " + Me.dtDocument.Rows(i)("FileDescription").ToString.Trim
                         bytes = DirectCast(Me.dtDocument.Rows(i)("FileData"), Byte())
                         stream = New MemoryStream(bytes)
+                        img = PctImage.Image
                         PctImage.Image = Image.FromStream(stream)
+                        If img IsNot Nothing Then img.Dispose()
                         XtraTabControlDoc.SelectedTabPage = XtraTabPagedoc
                     ElseIf Me.dtDocument.Rows(i)("PaymentPurpose").ToString = "SROPCT" Then
                         ctxtDocDescription.Text = Me.dtDocument.Rows(i)("DocName").ToString.Trim + " - " + Me.dtDocument.Rows(i)("FileDescription").ToString.Trim
                         bytes = DirectCast(Me.dtDocument.Rows(i)("FileData"), Byte())
                         stream = New MemoryStream(bytes)
+                        img = PctImage.Image
                         PctImage.Image = Image.FromStream(stream)
+                        If img IsNot Nothing Then img.Dispose()
                         XtraTabControlDoc.SelectedTabPage = XtraTabPagedoc
                     End If
                 Next
@@ -267,7 +281,9 @@ Partial Public Class frmEKYCVerification
                 ctxtDocDescription.Text = Me.dtDocument.Rows(xPosition)("DocName").ToString.Trim + " - " + Me.dtDocument.Rows(xPosition)("FileDescription").ToString.Trim
                 bytes = DirectCast(Me.dtDocument.Rows(xPosition)("FileData"), Byte())
                 stream = New MemoryStream(bytes)
+                img = PctImage.Image
                 PctImage.Image = Image.FromStream(stream)
+                If img IsNot Nothing Then img.Dispose()
             End If
         End If
     End Sub
