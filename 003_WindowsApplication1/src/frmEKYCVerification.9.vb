@@ -26,12 +26,14 @@ Partial Public Class frmEKYCVerification
             If mindex < dtFiles.Rows.Count Then
                 SaveCheck = True
                 Dim ms As New MemoryStream
-                ' A null file cell leaves the previous PDF in the viewer, while the description
+                ' A null file cell clears the viewer, while the description
                 ' below still switches to this row.
                 If Not IsDBNull(dtFiles.Rows(mindex)(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1902340))) Then
                     bytesarray = dtFiles.Rows(mindex)(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1902340))
                     ms = New MemoryStream(bytesarray)
                     PdfViewer1.LoadDocument(ms)
+                Else
+                    PdfViewer1.CloseDocument()
                 End If
 
                 ctxtpdfdesc.Text = dtFiles.Rows(mindex)(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2752028)).ToString.Trim
