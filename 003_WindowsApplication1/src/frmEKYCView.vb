@@ -80,8 +80,7 @@ Public Class frmEKYCView
                 End If
             End If
         Catch ex As Exception
-            HandleError(ex.StackTrace, Me)
-            HandleError(ex.InnerException, Me)
+            HandleError(ex, Me)
         End Try
 
     End Function
@@ -92,7 +91,7 @@ Public Class frmEKYCView
 
     Private Sub View_EntryData()
         Try
-            If leldfirmname.EditValue.ToString = "" Then
+            If leldfirmname.EditValue Is Nothing OrElse leldfirmname.EditValue.ToString = "" Then
                 ShowMessageBox("Please Select any entity..", "ZENSATRO", MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
                 Exit Sub
             End If
@@ -104,12 +103,18 @@ Public Class frmEKYCView
                 startdate = DtpFromDate.Text.ToString
                 enddate = DtpToDate.Text.ToString
                 checkconnection(True, "CHECK")
-                ldtEkyc = lo_dtEkyc.getEkycloginDetails(lo_Clioledmain, 2, 1, "", "ekyclogin", "", startdate, enddate, "ENTRY", "", leldfirmname.EditValue.ToString, "")
-                checkconnection(False, "CHECK")
+                Try
+                    ldtEkyc = lo_dtEkyc.getEkycloginDetails(lo_Clioledmain, 2, 1, "", "ekyclogin", "", startdate, enddate, "ENTRY", "", leldfirmname.EditValue.ToString, "")
+                Finally
+                    checkconnection(False, "CHECK")
+                End Try
             Else
                 Dim lbstatus As Object = checkconnection(True, "CHECK")
-                ldtEkyc = lo_dtEkyc.getEkycloginDetails(lo_Clioledmain, 2, 1, "", "ekyclogin", "", "", "", "", "", leldfirmname.EditValue.ToString, "")
-                Dim lbstatus1 As Object = checkconnection(False, "CHECK")
+                Try
+                    ldtEkyc = lo_dtEkyc.getEkycloginDetails(lo_Clioledmain, 2, 1, "", "ekyclogin", "", "", "", "", "", leldfirmname.EditValue.ToString, "")
+                Finally
+                    Dim lbstatus1 As Object = checkconnection(False, "CHECK")
+                End Try
             End If
             If ldtEkyc IsNot Nothing Then
                 If ldtEkyc.Rows.Count > 0 Then
@@ -210,8 +215,11 @@ Public Class frmEKYCView
             End If
             Dim ldtkyccount As New DataTable
             Dim lbstatuscount As Object = checkconnection(True, "CHECK")
-            ldtkyccount = lo_dtEkyc.getEkycloginDetails(lo_Clioledmain, 2, 2, "", "ekyclogin", "", "", "", "ENTRY", "", "", "")
-            Dim lbstatuscount1 As Object = checkconnection(False, "CHECK")
+            Try
+                ldtkyccount = lo_dtEkyc.getEkycloginDetails(lo_Clioledmain, 2, 2, "", "ekyclogin", "", "", "", "ENTRY", "", "", "")
+            Finally
+                Dim lbstatuscount1 As Object = checkconnection(False, "CHECK")
+            End Try
             Me.ctxtTotalPendingCount.Text = "0"
             If ldtkyccount IsNot Nothing Then
                 If ldtkyccount.Rows.Count > 0 Then
@@ -228,6 +236,7 @@ Public Class frmEKYCView
 #Region "General Functions"
     Private Sub GrVwMain_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GrVwMain.DoubleClick
         Dim lirowhandle As Integer = GrVwMain.FocusedRowHandle
+        If Not GrVwMain.IsDataRow(lirowhandle) Then Exit Sub
         WaitForm.Instance.DisplayWaitForm = True
         Dim ldclientname As String = (GrVwMain.GetRowCellValue(lirowhandle, "ekyc_client_name")).ToString.Trim
         LoEkycentry = New frmEKYCVerification()
@@ -285,7 +294,7 @@ Public Class frmEKYCView
 
                 'Dispose the Opened EKYC NEW.CS Form
                 For Each childform As Form In MainMenu.MdiChildren
-                    If childform.Text.Contains(" :: ") Then
+                    If TypeOf childform Is frmEKYCVerification AndAlso childform.Text.EndsWith(" :: ") Then
                         System.GC.Collect()
                         System.GC.SuppressFinalize(Me)
                         MyBase.Dispose(True)
@@ -383,14 +392,14 @@ Public Class frmEKYCView
                 larrparams.Add("" & lctype)
                 larrparams.Add("" & moShortCutMenu.LayoutName)
                 larrparams.Add("" & GrVwMain.Columns(lcfieldname).Width)
-                larrparams.Add("" & ldtexpression.Rows(0)(""))
+                larrparams.Add(If(ldtexpression.Rows.Count > 0, "" & ldtexpression.Rows(0)(""), ""))
                 Dim lcresult As String = CCEngine.ExecuteProcedure("", larrparams, Appserver, Currentfirmcode, Currentuserdb(0), 1)
                 If lcresult.Substring(0, 2) <> "" Then
                     DevExpress.XtraEditors.XtraMessageBox.Show(lcresult.Substring(2), "" & Me.Text, MessageBoxButtons.OK)
                     Exit Sub
                 End If
                 DevExpress.XtraEditors.XtraMessageBox.Show(lcresult.Substring(2), "" & Me.Text, MessageBoxButtons.OK)
-                GrVwMain.SaveLayoutToXml(XmlLayoutLocation & " :: " & Me.Text & ".xml", DevExpress.Utils.OptionsLayoutBase.FullLayout)
+                GrVwMain.SaveLayoutToXml(XmlLayoutLocation & "\" & Me.Text.Replace(" :: ", "").Trim() & ".xml", DevExpress.Utils.OptionsLayoutBase.FullLayout)
                 CCEngine.SaveLayoutDetails(7, Me.Text & "", moShortCutMenu.LayoutName, moShortCutMenu.IsDefaultLayout)
             End If
         Catch ex As Exception
