@@ -53,9 +53,10 @@ Public Class frmEditClientcode
 
 
     Private Sub ctxtOldclcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtOldclcode.KeyDown
-        Dim l_FrmSearch As New frmCommonSearch
+        Dim l_FrmSearch As frmCommonSearch
         Dim lcSearch() As String
         If e.KeyCode = Keys.F2 Then
+            l_FrmSearch = New frmCommonSearch
             pHelpon = "Client"
             l_FrmSearch.ShowDialog(Me)
             pHelpon = ""
@@ -64,6 +65,7 @@ Public Class frmEditClientcode
                 lcSearch = Split(l_FrmSearch.pcSearchRetString, "¥")
                 ctxtOldclcode.Text = lcSearch(0).ToString.Trim
             End If
+            l_FrmSearch.Dispose()
         ElseIf e.KeyCode = Keys.F1 Then
             Help.ShowHelp(Me, Application.StartupPath & "\ZENSATRO.chm", HelpNavigator.TopicId, "1078")
         End If
@@ -140,6 +142,9 @@ Public Class frmEditClientcode
                     DevExpress.XtraEditors.XtraMessageBox.Show("Enter correct Old Client Code", "ZENSATRO: " & Me.Text, MessageBoxButtons.OK)
                     Exit Sub
                 End If
+            Else
+                DevExpress.XtraEditors.XtraMessageBox.Show("Enter correct Old Client Code", "ZENSATRO: " & Me.Text, MessageBoxButtons.OK)
+                Exit Sub
             End If
 
             ' Only the first matching row is used if the code matches more than one.
@@ -156,10 +161,10 @@ Public Class frmEditClientcode
             lcResult = LD_ExecProcedure("ZENSATRO.SP_EDITCLIENTCODE", larrInputParam, gcUserId, gcUserPass, gcDataString(0), 1)
 
 
-            ' The first two characters of the result are dropped before comparing. A result
+            ' The first two characters of the result are the status that is compared. A result
             ' shorter than two characters throws and goes to CatchOperations. Any result other
             ' than "99" clears both codes. "99" keeps them on screen.
-            If lcResult.Substring(2) <> "99" Then
+            If lcResult.Substring(0, 2) <> "99" Then
                 DevExpress.XtraEditors.XtraMessageBox.Show(lcResult.Substring(2), "ZENSATRO: " & Me.Text, MessageBoxButtons.OK)
                 mcUact = ""
                 ctxtNewclcode.Text = ""
