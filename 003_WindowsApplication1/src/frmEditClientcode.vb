@@ -74,8 +74,8 @@ Public Class frmEditClientcode
     Private Sub txtOldclcode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtOldclcode.KeyDown
         Dim objfrmcommonsearch As frmCommonSearch
 
-        objfrmcommonsearch = New frmCommonSearch
         If e.KeyCode = Keys.F2 Then
+            objfrmcommonsearch = New frmCommonSearch
             gProc = "ClCode"
             Dim iResult As DialogResult = objfrmcommonsearch.ShowDialog(Me)
             ' Cleared straight after the dialog so the next search does not reuse "ClCode".
@@ -87,6 +87,7 @@ Public Class frmEditClientcode
 
                 ctxtOldclcode.Text = searchData(0).ToString.Trim
             End If
+            objfrmcommonsearch.Dispose()
         ElseIf e.KeyCode = Keys.F1 Then
             Dim PcharHelp As String
             PcharHelp = Application.StartupPath & "\ApexCtrblCtrl2.hlp"
@@ -170,6 +171,9 @@ Public Class frmEditClientcode
 
                     Exit Sub
                 End If
+            Else
+                XtraMessageBox.Show(ApplicationName, gAppName & Me.Text, MessageBoxButtons.OK)
+                Exit Sub
             End If
 
             updat = CLng(dtcl.Rows(0).Item("CL_ENTRY_NO").ToString.Trim)
