@@ -42,14 +42,17 @@ Public Class frmEkycAdminpanel
         ' A result whose first two characters are "00" means connected. Anything else skips the
         ' whole refresh and shows the message, once per tick while the timer runs.
         If strConnResult.Substring(0, 2) <> "00" Then
+            t.Stop()
             Dim msgResult As MsgBoxResult = MsgBox("Unable to connect to the CCM server.", vbOKOnly)
+            t.Start()
         Else
             Dim dtmain As New DataTable
             ' The connection is opened just before each query and closed right after. Keep every
             ' query between a True and a False call.
             Dim op As Object = KeepFlgExpcp(True, NotSendString) ''to keep the application's flag
+            Try
             ' Loads the detail rows. When the firm box shows the "Fake" null text, "Fake" is sent
-            ' as the firm. Because IIf evaluates both branches, EditValue is still read then.
+            ' as the firm, and EditValue is not read then.
             dtmain = objEkycData.getEkycloginDetails(objCliole,
                                          2,
                                          1,
@@ -60,11 +63,12 @@ Public Class frmEkycAdminpanel
                                          "",
                                          "",
                                          "",
-                                         IIf(leFirm.Text = "Fake", "Fake", leFirm.EditValue.ToString.Trim),
+                                         If(leFirm.Text = "Fake", "Fake", leFirm.EditValue.ToString.Trim),
                                          "N")
-
+            Finally
 
             Dim jk As Object = KeepFlgExpcp(False, NotSendString) ''to keep the application's flag
+            End Try
 
             GrConMain.DataSource = dtmain
             ' Total Login is the number of grid rows returned for the selected firm.
@@ -103,9 +107,9 @@ Public Class frmEkycAdminpanel
             Dim dt As DataTable
             dt = New DataTable
             Dim popy As Object = KeepFlgExpcp(True, NotSendString) ''to keep the application's flag
-
-            ' The count queries pass EditValue as it is, without the "Fake" substitution used for
-            ' the grid.
+            Try
+            ' The count queries send "Fake" as the firm, as the grid does, when the firm box shows
+            ' the "Fake" null text.
             dt = objEkycData.getEkycloginDetails(objCliole,
                                      2,
                                      2,
@@ -116,10 +120,11 @@ Public Class frmEkycAdminpanel
                                      "",
                                      "",
                                      "",
-                                     leFirm.EditValue.ToString,
+                                     If(leFirm.Text = "Fake", "Fake", leFirm.EditValue.ToString),
                                      "N")
-
+            Finally
             Dim opl As Object = KeepFlgExpcp(False, NotSendString) ''to keep the application's flag
+            End Try
 
             ' The count is the first cell of the first row, so the query must return at least one
             ' row.
@@ -129,6 +134,7 @@ Public Class frmEkycAdminpanel
             Dim dt1 As DataTable
             dt1 = New DataTable
             KeepFlgExpcp(True, NotSendString) ''to keep the application's flag
+            Try
             dt1 = objEkycData.getEkycloginDetails(objCliole,
                                       2,
                                       2,
@@ -139,9 +145,11 @@ Public Class frmEkycAdminpanel
                                       "",
                                       "",
                                       "",
-                                      leFirm.EditValue.ToString,
+                                      If(leFirm.Text = "Fake", "Fake", leFirm.EditValue.ToString),
                                       "N")
+            Finally
             KeepFlgExpcp(False, NotSendString) ''to keep the application's flag
+            End Try
             ctxtTotalSucessClient.Text = dt1.Rows(0).Item(0).ToString.Trim
         End If
     End Sub
@@ -373,10 +381,10 @@ Public Class frmEkycAdminpanel
                     .Properties.NullText = "Fake"
 
                     Dim Firm_Code As Integer = .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Firm_ID", 20, "Firm Name"))
-                    Dim Firm_Name As Integer = .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Firm_Name", 10, "Firm_ID"))
+                    Dim Firm_Name As Integer = .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Firm Name", 10, "Firm_ID"))
                     .Properties.DisplayMember = "Firm_ID"
-                    .Properties.ValueMember = "Firm_Name"
-                    .Properties.Columns("Firm_Name").Visible = False
+                    .Properties.ValueMember = "Firm Name"
+                    .Properties.Columns("Firm Name").Visible = False
                 End If
             End With
             ' The first firm is selected so EditValue has a value before the first tick reads it,
