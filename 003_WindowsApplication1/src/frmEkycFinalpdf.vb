@@ -234,6 +234,7 @@ Public Class frmEkycFinalpdf
                                 ' Exiting here skips Timer1.Start, so no processing begins.
                                 If Not IO.File.Exists(formpath) Then
                                     DevExpress.XtraEditors.XtraMessageBox.Show(CCMFormConstants.filenotfound & formpath)
+                                    gblnclosestatus = True
                                     Exit Sub
                                 End If
                         End Select
@@ -261,6 +262,7 @@ Public Class frmEkycFinalpdf
                                 formpath = Application.StartupPath & CCMFormConstants.finalpdfformpath & g_formname
                                 If Not IO.File.Exists(formpath) Then
                                     DevExpress.XtraEditors.XtraMessageBox.Show(CCMFormConstants.filenotfound & formpath)
+                                    gblnclosestatus = True
                                     Exit Sub
                                 End If
                         End Select
@@ -270,6 +272,7 @@ Public Class frmEkycFinalpdf
                         g_agreementpath = Application.StartupPath & CCMFormConstants.efacilitiyagreementpath
                         If Not IO.File.Exists(g_agreementpath) Then
                             Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(CCMFormConstants.filenotfound & g_agreementpath)
+                            gblnclosestatus = True
                             Exit Sub
                         End If
                     End If
@@ -366,7 +369,7 @@ Public Class frmEkycFinalpdf
                 goutputfile = CCMFormConstants.finalpdfprefix & Trim(m_formcode) & g_Formparameter & Now.ToString("yyyyMMddHHmmss") & Now.Ticks & CCMFormConstants.finalpdfsuffix
                 rchTextEmailFormat.ExportToPdf(g_link & goutputcopyfile)
                 If Not AppendFile(g_link & goutputcopyfile, g_link & goutputfile) Then
-                    Return True
+                    Return False
                 End If
             Else
                 goutputfile = CCMFormConstants.finalpdfprefix & Trim(m_formcode) & g_Formparameter & Now.ToString("yyyyMMddHHmmss") & Now.Ticks & CCMFormConstants.finalpdfsuffix
@@ -392,6 +395,7 @@ Public Class frmEkycFinalpdf
         Dim streamimage As MemoryStream
         Dim imgnetworks1 As iTextSharp.text.Image
         Dim gsetimageheight As Integer
+        Dim fspdf As FileStream = Nothing
 
         Try
 
@@ -410,10 +414,13 @@ Public Class frmEkycFinalpdf
             dsetmergefiles = SelectTransactionSpecifyinstring(loadname, ActivationStatus)
 
             ' -------------------------loading begings-----------------
+            readerpdf = New PdfReader(inputpdffilename)
+            readerpdf.Close()
             documentpdf = New iTextSharp.text.Document()
             ' OpenOrCreate does not truncate an existing file. Output names carry a timestamp plus
             ' ticks, so each run is expected to write a file that does not exist yet.
-            writerpdf = PdfWriter.GetInstance(documentpdf, New FileStream(goutputfile, FileMode.OpenOrCreate, FileAccess.ReadWrite))
+            fspdf = New FileStream(goutputfile, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+            writerpdf = PdfWriter.GetInstance(documentpdf, fspdf)
             documentpdf.Open()
             AddPdf(inputpdffilename, documentpdf, writerpdf, False, Nothing, "")
 
@@ -438,6 +445,7 @@ Public Class frmEkycFinalpdf
                     Dim imgnetworks As System.Drawing.Image = System.Drawing.Image.FromStream(pitmgstreams)
 
                     Dim scalewidth As Integer = (imgnetworks.Width / 2)
+                    gsetimageheight = (imgnetworks.Height / 2)
                     ' An image smaller than half the page in both directions keeps its pixel size.
                     ' Anything larger is shrunk by the first whole divisor from 2 to 10 that fits
                     ' within the page less 50 points.
@@ -448,7 +456,7 @@ Public Class frmEkycFinalpdf
                         For j = 2 To 10
                             ' For example, a 3000x4000 image on a 595x842 page fails at divisors 2
                             ' to 5 and fits at 6, as 500x667. If no divisor up to 10 fits, the
-                            ' width stays at half the original.
+                            ' width and height stay at half the original.
                             If imgnetworks.Width / j < documentpdf.PageSize.Width - 50 And imgnetworks.Height / j < documentpdf.PageSize.Height - 50 Then
                                 scalewidth = imgnetworks.Width / j
                                 gsetimageheight = imgnetworks.Height / j
@@ -478,6 +486,11 @@ Public Class frmEkycFinalpdf
             PdfViewer1.LoadDocument(goutputfile)
             Return True
         Catch ex As Exception
+            Try
+                If documentpdf IsNot Nothing AndAlso documentpdf.IsOpen() Then documentpdf.Close()
+            Catch
+            End Try
+            If fspdf IsNot Nothing Then fspdf.Dispose()
             Dim result As DialogResult = ShowMessage("", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
             ProjectException(ex, Me)
             Timer1.Stop()
@@ -522,7 +535,7 @@ Public Class frmEkycFinalpdf
                 Dim imgnetworkslogo As Image = Image.FromStream(stre)
                 ' Every stored image is stretched to 75x75 regardless of its aspect ratio.
                 Dim gimage As New Bitmap(imgnetworkslogo, New Size(75, 75))
-                Dim sImageToFind As String = dtblimages.Rows(0).Item(CCMFormConstants.imagefindcolumn).ToString.Trim
+                Dim sImageToFind As String = dtblimages.Rows(m).Item(CCMFormConstants.imagefindcolumn).ToString.Trim
                 Dim r As DevExpress.XtraRichEdit.API.Native.DocumentRange() = doc.FindAll(sImageToFind, DevExpress.XtraRichEdit.API.Native.SearchOptions.None)
 
                 For Each rr As DevExpress.XtraRichEdit.API.Native.DocumentRange In r
@@ -546,7 +559,7 @@ Public Class frmEkycFinalpdf
                 Dim stre As New MemoryStream(bytes)
                 Dim imgnetworkslogo As Image = Image.FromStream(stre)
                 Dim gimage As New Bitmap(imgnetworkslogo, New Size(75, 75))
-                Dim sImageToFind As String = dtblimages.Rows(0).Item(CCMFormConstants.signfindcolumn).ToString.Trim
+                Dim sImageToFind As String = dtblimages.Rows(m).Item(CCMFormConstants.signfindcolumn).ToString.Trim
                 Dim r As DevExpress.XtraRichEdit.API.Native.DocumentRange() = doc.FindAll(sImageToFind, DevExpress.XtraRichEdit.API.Native.SearchOptions.None)
 
                 For Each rr As DevExpress.XtraRichEdit.API.Native.DocumentRange In r
@@ -621,8 +634,8 @@ Public Class frmEkycFinalpdf
             Else
                 Try
                     ' A read failure is only shown here, which leaves reader as Nothing. The
-                    ' NumberOfPages call below then throws into the outer Catch, which stops the
-                    ' timer.
+                    ' NumberOfPages call below then throws into the outer Catch, which passes it
+                    ' on to AppendFile.
                     reader = New PdfReader(sInFilePath)
                 Catch ex As Exception
                     MsgBox(ex.Message & CCMFormConstants.pdfreaderror & sInFilePath)
@@ -661,8 +674,8 @@ Public Class frmEkycFinalpdf
             Loop
             reader.Close()
         Catch ex As Exception
-            ProjectException(ex, Me)
-            Timer1.Stop()
+            ' AppendFile's Catch reports the error, stops the timer and fails the merge.
+            Throw
         End Try
     End Sub
 
@@ -846,10 +859,10 @@ Public Class frmEkycFinalpdf
                     gaDocumentid.Add(g_link & goutputfile)
                 Else
                     Dim ekycendpoint As New EndpointAddress(g_ekycflag & CCMFormConstants.ekycservicepath)
-                    Dim ekycclient As WindowsApplication1.IxtaNorService.Service1Client = New WindowsApplication1.IxtaNorService.Service1Client()
-                    ekycclient = CreateIxtaNorServiceClient(g_ekycflag & CCMFormConstants.ekycservicepath)
+                    Dim ekycclient As WindowsApplication1.IxtaNorService.Service1Client = CreateIxtaNorServiceClient(g_ekycflag & CCMFormConstants.ekycservicepath)
                     Dim filebytes As Byte() = System.IO.File.ReadAllBytes(g_link & goutputfile)
                     Dim struploadresult As String = ekycclient.UploadFile(goutputfile, filebytes)
+                    ekycclient.Close()
                     If struploadresult.Trim() <> cls_license.SUCCESS Then
                         Dim result5 As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(CCMFormConstants.msg_uploadfailed, Me.Text)
                         Timer1.Stop()
@@ -1022,7 +1035,7 @@ Public Class frmEkycFinalpdf
             Logger.WriteLog(LogCategory.CWF, "cls_notification email ")
             If Len(Trim(CStr(dtblEmailFinaldata.Rows(0).Item(CCMFormConstants.emailcolumn)))) > 0 Then
                 toemail = Trim(CStr(dtblEmailFinaldata.Rows(0).Item(CCMFormConstants.emailcolumn)))
-                ccemail = Trim(CStr(dtblEmailFinaldata.Rows(0).Item(CCMFormConstants.ccemailcolumn)))
+                ccemail = Trim(dtblEmailFinaldata.Rows(0).Item(CCMFormConstants.ccemailcolumn).ToString)
                 stampnumber = Trim(CStr(dtblEmailFinaldata.Rows(0).Item(CCMFormConstants.strmailrecipient)))
                 emailbody = String.Empty
                 intindex = 0
@@ -1042,7 +1055,7 @@ Public Class frmEkycFinalpdf
                     If dtblEmailFinaldata.Columns.Contains(fieldname) Then
                         ' Only placeholders naming an existing column of row 0 are replaced.
                         ' Unknown names stay in the mail as typed.
-                        htmlbody = htmlbody.Replace(CCMFormConstants.fieldstart & fieldname & CCMFormConstants.fieldend, CStr(dtblEmailFinaldata.Rows(0).Item(fieldname)))
+                        htmlbody = htmlbody.Replace(CCMFormConstants.fieldstart & fieldname & CCMFormConstants.fieldend, dtblEmailFinaldata.Rows(0).Item(fieldname).ToString)
                     End If
                 Next
                 ' A placeholder at position 0 counts as absent here. In that case the links are
@@ -1060,6 +1073,7 @@ Public Class frmEkycFinalpdf
                         ' several addresses fails in MailAddress, lands in the inner Catch, and
                         ' its message is what gets shown.
                         objmailmessage.To.Add(New MailAddress(toemail))
+                        If ccemail <> "" Then objmailmessage.CC.Add(ccemail)
                         objmailmessage.Subject = g_EmailSubject
                         objmailmessage.IsBodyHtml = True
                         objmailmessage.Body = emailbody
@@ -1086,6 +1100,7 @@ Public Class frmEkycFinalpdf
                         objMailItem = objOutlook.CreateItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem)
                         CallByName(objMailItem, CCMFormConstants.outlooksubject, CallType.Let, g_EmailSubject)
                         CallByName(objMailItem, CCMFormConstants.outlookbody, CallType.Let, emailbody)
+                        If ccemail <> "" Then CallByName(objMailItem, "CC", CallType.Let, ccemail)
                         ' Local files collected in gaDocumentid are attached only when the request
                         ' branch is not Logdet. On that path the mail carries links only.
                         If g_reqbranchcode <> CCMFormConstants.Logdet Then
@@ -1248,6 +1263,7 @@ Public Class frmEkycFinalpdf
         Catch ex As Exception
             ProjectException(ex, Me)
             Timer1.Stop()
+            gblnclosestatus = True
             Exit Sub
         End Try
     End Sub
@@ -1282,10 +1298,12 @@ Public Class frmEkycFinalpdf
                 If Not cls_attachfiletoemailformat() Then
                     gblnclosestatus = True
                     MyBase.Close()
+                    Return False
                 Else
                     If Not cls_createtextimage() Then
                         gblnclosestatus = True
                         MyBase.Close()
+                        Return False
                     End If
                 End If
             End If
