@@ -22,14 +22,21 @@ Public Class frmEkycUserpanel
         timer.Start()
     End Sub
     Private Sub OnTimerTick(sender As Object, e As EventArgs)
-        loadGrid()
+        Try
+            loadGrid()
+        Catch ex As Exception
+            ExceptionLogging.SendErrorToText(ex)
+        End Try
     End Sub
     Private Sub loadGrid()
         ' The connection is re-initialised on every tick. Success is the first two characters
         ' equalling RTN_OK, so the result needs at least two characters.
         Dim arrDetails As String = clib.CCMInitconnection(str_Adminconstr(0), str_Adminssoid, str_Adminpwd)
         If (Not arrDetails.Substring(0, 2) = RTN_OK) Then
-            ' This message box repeats on every tick for as long as the connection keeps failing.
+            ' The refresh stops before this message box, so it is shown once; Start resumes it.
+            timer.Stop()
+            CmdStop.Enabled = False
+            cmdStart.Enabled = True
             MsgBox("Unable to connect to the database.")
         Else
             Dim dtClient As New DataTable
@@ -108,7 +115,7 @@ Public Class frmEkycUserpanel
     ''' </summary>
     Public Sub oncustomdrawcell(gridview As DevExpress.XtraGrid.Views.Grid.GridView, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs)
         Try
-            Dim colIndex As Integer = e.Column.VisibleIndex
+            Dim colIndex As Integer = e.Column.AbsoluteIndex
             Dim columname As String = ""
             Dim val As String = ""
             Dim prevals As String = ""
@@ -117,8 +124,8 @@ Public Class frmEkycUserpanel
             columname = GrVwMain.Columns(colIndex).Caption
             ' The leftmost column has nothing before it, so prevals stays "" and red is never
             ' applied there.
-            If colIndex > 0 Then
-                prevals = GrVwMain.GetRowCellValue(e.RowHandle, GrVwMain.Columns(colIndex - 1)).ToString.Trim '' Skip 0 index column
+            If e.Column.VisibleIndex > 0 Then
+                prevals = GrVwMain.GetRowCellValue(e.RowHandle, GrVwMain.VisibleColumns(e.Column.VisibleIndex - 1)).ToString.Trim '' Skip 0 index column
             End If
             Select Case columname
                 Case "Pan Success Detected On Income Tax Portal"
@@ -220,15 +227,15 @@ Public Class frmEkycUserpanel
     Private Sub GrVwMain_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GrVwMain.CellValueChanged
         Try
             Dim rowHandle = GrVwMain.FocusedRowHandle
-            ' Row handle 0 returns early, so a change on the first data row sends no update.
-            If e.RowHandle = 0 Then
+            ' Negative row handles return early, so only data rows send an update.
+            If e.RowHandle < 0 Then
                 Return
             End If
             Dim userName As String = GrVwMain.GetRowCellValue(e.RowHandle, "Username").ToString
             If e.Column.FieldName = "Status" Then
                 ' Option Compare Text makes this comparison case-insensitive.
                 If e.Value = "ByPassing" Then
-                    If XtraMessageBox.Show("Are You Sure You Want To Approved This ByPassing For URL Visit" + vbNewLine + "UserName:- ", "" & Me.Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then
+                    If XtraMessageBox.Show("Are You Sure You Want To Approved This ByPassing For URL Visit" + vbNewLine + "UserName:- " + userName, "" & Me.Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then
                         Dim arrvald As String = starcheck.Updateformstatus(clib, 2, userName, "ByPassing", "")
                         ' VB string equality treats Nothing and "" alike, so both show
                         ' clib.gcErrormessage.
@@ -241,8 +248,10 @@ Public Class frmEkycUserpanel
                             End If
                             Dim can As DialogResult = XtraMessageBox.Show("Approved Successfully For Username :- " + userName + " BYPass", "" & Me.Text)
                             ' The timer is restarted only after a successful update; the Start and
-                            ' Stop buttons are not toggled here.
+                            ' Stop buttons follow it.
                             Me.timer.Start()
+                            CmdStop.Enabled = True
+                            cmdStart.Enabled = False
                         End If
                     End If
                 End If
