@@ -50,6 +50,7 @@ Public Class frmEkycrejection
         Catch ex As Exception
             ' If loading fails, the lookup stays empty and Save keeps refusing.
             Call SaveLogErrorInTextFile(ex, Nothing)
+            ShowMessage("Unable to load reject reasons", "Credit Analyst Details", MessageBoxButtons.OK, MessageBoxIcon.Error, Nothing)
         End Try
     End Sub
 End Class
