@@ -8,7 +8,7 @@ Public Class frmEmailDisplay
         Dim msgbxmessage As String = ""
         Dim ds As New DataSet
         ' The XML file must exist and give at least one table, or loading throws.
-        ds.ReadXml(Application.StartupPath & "DataTable/UserEmail.xml")
+        ds.ReadXml(System.IO.Path.Combine(Application.StartupPath, "DataTable/UserEmail.xml"))
         grConMain.DataSource = ds.Tables(0)
         grVwMain.OptionsBehavior.Editable = False
         grVwMain.OptionsView.ShowGroupPanel = False
