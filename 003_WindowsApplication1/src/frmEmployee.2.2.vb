@@ -403,10 +403,12 @@ Partial Public Class frmEmployee
                     mCucat = ""
                 End If
             ElseIf lnChoice = vbNo Then
-                ' After No, the mode is set to "U" and the employee code is locked.
-                mCucat = "U"
+                ' After No, editing continues in the current mode, and in update mode the employee
+                ' code is locked.
                 moLdcommFunc.LD_EnableChange(Me, True)
-                ctxtEmployeecode.Enabled = False
+                If mCucat = "U" Then
+                    ctxtEmployeecode.Enabled = False
+                End If
             ElseIf lnChoice = vbCancel Then
                 mCucat = "R"
                 moLdcommFunc.LD_EnableChange(Me, False)
