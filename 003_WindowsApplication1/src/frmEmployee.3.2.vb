@@ -229,7 +229,7 @@ Partial Public Class frmEmployee
     ''' One handler serves several editors. The sender's control name picks the topic ID in the help
     ''' file in the application's startup folder.
     ''' </summary>
-    Private Sub ctxtEmployeecode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtDepartment.KeyDown, ctxtPannumber.KeyDown, ctxtEmployeecode.KeyDown, dtxtJoiningdate.KeyDown, dtxtRelievingdate.KeyDown, ccboEmployeetype.KeyDown
+    Private Sub ctxtEmployeecode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtDepartment.KeyDown, ctxtPannumber.KeyDown, ctxtEmployeecode.KeyDown, dtxtJoiningdate.KeyDown, dtxtRelievingdate.KeyDown, ccboEmployeetype.KeyDown, ctxtEmployeename.KeyDown, leBranch.KeyDown, leZonalCode.KeyDown
 
         Try
             If e.KeyCode = Keys.F1 Then
@@ -242,9 +242,9 @@ Partial Public Class frmEmployee
                         Help.ShowHelp(Me, System.Windows.Forms.Application.StartupPath & "\ZENSATRO.chm", System.Windows.Forms.HelpNavigator.TopicId, "2584")
                     Case "ctxtPannumber"
                         Help.ShowHelp(Me, System.Windows.Forms.Application.StartupPath & "\ZENSATRO.chm", System.Windows.Forms.HelpNavigator.TopicId, "2585")
-                    Case "ctxtBranchname"
+                    Case "ctxtBranchname", "leBranch"
                         Help.ShowHelp(Me, System.Windows.Forms.Application.StartupPath & "\ZENSATRO.chm", System.Windows.Forms.HelpNavigator.TopicId, "2586")
-                    Case "ctxtZone"
+                    Case "ctxtZone", "leZonalCode"
                         Help.ShowHelp(Me, System.Windows.Forms.Application.StartupPath & "\ZENSATRO.chm", System.Windows.Forms.HelpNavigator.TopicId, "2587")
                     Case "ctxtDepartment"
                         Help.ShowHelp(Me, System.Windows.Forms.Application.StartupPath & "\ZENSATRO.chm", System.Windows.Forms.HelpNavigator.TopicId, "2588")
