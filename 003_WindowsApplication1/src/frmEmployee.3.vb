@@ -69,12 +69,17 @@ Partial Public Class frmEmployee
             hr = XtraMessageBox.Show(xmsg_Doyouwanttoexitfrompage, gMsgCaption, MessageBoxButtons.YesNo)
             If hr = Windows.Forms.DialogResult.Yes Then
                 pbClosing = True
-                Dim frm1 As New frmMenu
+                Dim frm1 As frmMenu = Nothing
+                For Each openForm As Form In Application.OpenForms
+                    If TypeOf openForm Is frmMenu Then frm1 = DirectCast(openForm, frmMenu)
+                Next
 
-                frm1.mnucompparameter.Enabled = True
-                frm1.mnCompany.Enabled = True
-                frm1.mnuResetDisplay.Enabled = True
-                frm1.mnuEmployee.Enabled = True
+                If frm1 IsNot Nothing Then
+                    frm1.mnucompparameter.Enabled = True
+                    frm1.mnCompany.Enabled = True
+                    frm1.mnuResetDisplay.Enabled = True
+                    frm1.mnuEmployee.Enabled = True
+                End If
                 frm1 = Nothing
                 pToolbarBase = Nothing
                 pCommonClass = Nothing
@@ -127,6 +132,7 @@ Partial Public Class frmEmployee
     'Deleting exisitng 
     Private Sub brbtnDelete_ItemClick() Handles Me.DeleteClicked
         Dim hr As DialogResult
+        If Not validactivityrights("D", gcActiveMenuName) Then Exit Sub
 
         Try
 
@@ -243,9 +249,8 @@ Partial Public Class frmEmployee
                 pcSaveFlag = ""
 
             ElseIf result = 7 Then
-                Me.pcSaveFlag = "E"
                 pCommonClass.LD_EnableChange(Me, True)
-                Me.ctxtEmployeecode.Enabled = False
+                If Me.pcSaveFlag = "E" Then Me.ctxtEmployeecode.Enabled = False
 
             ElseIf result = 2 Then
                 ' Cancel drops the pending change, locks the controls, reloads the list and shows
