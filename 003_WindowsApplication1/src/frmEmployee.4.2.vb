@@ -139,9 +139,9 @@ Partial Public Class frmEmployee
             lcQuery += " Order by tblEmpmaster.cEmpname"
             moGridSet = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcMessage)
             If Not moGridSet Is Nothing Then
-                ' An empty result leaves the grid bound to whatever it showed before.
+                ' An empty result is still bound, so the grid is cleared.
+                grEmployeeDetails.DataSource = moGridSet.DefaultView
                 If moGridSet.Rows.Count > 0 Then
-                    grEmployeeDetails.DataSource = moGridSet.DefaultView
                     grvwEmployee.OptionsView.ColumnAutoWidth = True
                     grvwEmployee.BestFitColumns()
                     SetGridFeatures(grvwEmployee)
@@ -174,18 +174,20 @@ Partial Public Class frmEmployee
         Try
             Dim lnCurrentRow As Integer
             ' This key event is handled before the grid moves focus, so the target row is the
-            ' current index plus or minus one.
+            ' focused row handle plus or minus one, mapped to its data source row index.
             lnCurrentRow = Me.grvwEmployee.GetFocusedDataSourceRowIndex
             If e.KeyCode = Keys.Down Then
                 ' The IsLastRow and IsFirstRow guards keep the index inside moGridSet.
                 If Not grvwEmployee.IsLastRow Then
-                    Call DisplayRecords(moGridSet.Rows(lnCurrentRow + 1).Item(0).ToString)
-                    dnFillDisplay.Position = lnCurrentRow + 1
+                    lnCurrentRow = Me.grvwEmployee.GetDataSourceRowIndex(Me.grvwEmployee.FocusedRowHandle + 1)
+                    Call DisplayRecords(moGridSet.Rows(lnCurrentRow).Item(0).ToString)
+                    dnFillDisplay.Position = lnCurrentRow
                 End If
             ElseIf e.KeyCode = Keys.Up Then
                 If Not grvwEmployee.IsFirstRow Then
-                    Call DisplayRecords(moGridSet.Rows(lnCurrentRow - 1).Item(0).ToString)
-                    dnFillDisplay.Position = lnCurrentRow - 1
+                    lnCurrentRow = Me.grvwEmployee.GetDataSourceRowIndex(Me.grvwEmployee.FocusedRowHandle - 1)
+                    Call DisplayRecords(moGridSet.Rows(lnCurrentRow).Item(0).ToString)
+                    dnFillDisplay.Position = lnCurrentRow
                 End If
             End If
         Catch ex As Exception
