@@ -36,7 +36,7 @@ Partial Public Class frmEmployee
             If e.KeyCode = System.Windows.Forms.Keys.Escape Then
                 RaiseEvent EscapeKeyPressed()
             ElseIf e.KeyCode = Keys.F1 Then
-                Help.ShowHelp(Me, Application.StartupPath & "ccm.chm", HelpNavigator.TopicId, "email.htm")
+                Help.ShowHelp(Me, System.IO.Path.Combine(Application.StartupPath, "ccm.chm"), HelpNavigator.TopicId, "email.htm")
             End If
             ' P and N act as Prev and Next except for these two org codes. Option Compare Text
             ' makes these string comparisons case-insensitive.
@@ -155,9 +155,9 @@ Partial Public Class frmEmployee
                 ctxtPannumber.Text = Trim(tblEmployee(0)(5).ToString)
                 leBranch.Text = Trim(tblEmployee(0)(8).ToString)
                 leZonalCode.Text = Trim(tblEmployee(0)(16).ToString)
-                ' A null joining date makes CStr raise an error. The catch below then leaves the
-                ' later fields holding the previous employee's values.
-                dtxtJoiningdate.Text = CStr(tblEmployee(0)(17))
+                ' A null joining date clears the date box instead of being passed to CStr, so
+                ' the later fields are still filled.
+                dtxtJoiningdate.Text = If(IsDBNull(tblEmployee(0)(17)), "", CStr(tblEmployee(0)(17)))
 
                 ctxtDepartment.Text = Trim(tblEmployee(0)(21).ToString)
 
