@@ -223,11 +223,11 @@ Partial Public Class frmEmployee
             Dim dsResult As String
             dsResult = objcompspemast.getEmployee(gCompanyCode, 1, "", "", gUserContext)
             dtSchemeList = PopulateDT(dsResult, gResultTableIndex, gResultFormat, gResultMessages(0), tempMsg, gUserContext)
-            ' An empty or missing result leaves the grid's current data source as it was.
-            ' dtSchemeList is still replaced.
+            ' A missing result leaves the grid's current data source as it was. An empty result
+            ' is still bound, so the grid shows no rows. dtSchemeList is still replaced.
             If Not dtSchemeList Is Nothing Then
+                grEmployeeDetails.DataSource = dtSchemeList.DefaultView
                 If dtSchemeList.Rows.Count > 0 Then
-                    grEmployeeDetails.DataSource = dtSchemeList.DefaultView
                     grvwEmployee.OptionsView.ColumnAutoWidth = True
                     grvwEmployee.BestFitColumns()
                     AdjustGridDisplay(grvwEmployee)
@@ -257,19 +257,21 @@ Partial Public Class frmEmployee
 
     Private Sub grvwEmployee_ProcessGridKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grEmployeeDetails.ProcessGridKey
         Try
-            ' The key is seen before the grid moves focus, so indx is still the old row and plus
-            ' or minus one targets the row being entered. The IsLastRow and IsFirstRow guards keep
-            ' that index inside Rows.
+            ' The key is seen before the grid moves focus, so the focused row is still the old
+            ' one and the next or previous visible row is the row being entered. The IsLastRow
+            ' and IsFirstRow guards keep that row inside the view.
             Dim indx As Integer = grvwEmployee.GetFocusedDataSourceRowIndex()
             If e.KeyCode = Keys.Down Then
                 If grvwEmployee.IsLastRow = False Then
-                    FillGridDisplay(dtSchemeList.Rows(indx + 1)(0).ToString)
-                    dnFillDisplay.Position = indx + 1
+                    indx = grvwEmployee.GetDataSourceRowIndex(grvwEmployee.GetVisibleRowHandle(grvwEmployee.GetVisibleIndex(grvwEmployee.FocusedRowHandle) + 1))
+                    FillGridDisplay(dtSchemeList.Rows(indx)(0).ToString)
+                    dnFillDisplay.Position = indx
                 End If
             ElseIf e.KeyCode = Keys.Up Then
                 If grvwEmployee.IsFirstRow = False Then
-                    FillGridDisplay(dtSchemeList.Rows(indx - 1)(0).ToString)
-                    dnFillDisplay.Position = indx - 1
+                    indx = grvwEmployee.GetDataSourceRowIndex(grvwEmployee.GetVisibleRowHandle(grvwEmployee.GetVisibleIndex(grvwEmployee.FocusedRowHandle) - 1))
+                    FillGridDisplay(dtSchemeList.Rows(indx)(0).ToString)
+                    dnFillDisplay.Position = indx
                 End If
             End If
         Catch ex As Exception
