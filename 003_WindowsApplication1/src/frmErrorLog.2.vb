@@ -14,7 +14,7 @@ Public Class frmErrorLog
     Private moDataTable As New DataTable
     Private moblanktable As New DataTable
     ''' <summary>
-    ''' Set only by the Exit button; FormClosing cancels every close while it is False.
+    ''' Set only by the Exit button; FormClosing cancels every user close while it is False.
     ''' </summary>
     Private mbFormClose As Boolean
 
@@ -68,9 +68,9 @@ Public Class frmErrorLog
     End Property
 
     Private Sub frmErrorLog_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Closing is cancelled unless cmdexit_Click set mbFormClose, so the close box and Alt+F4
+        ' A user close is cancelled unless cmdexit_Click set mbFormClose, so the close box and Alt+F4
         ' do nothing; only the Exit button, after its confirmation, closes the form.
-        If mbFormClose = False Then
+        If mbFormClose = False AndAlso e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
             e.Cancel = True
         End If
         ' Runs on every close attempt, including the cancelled ones.
@@ -175,6 +175,8 @@ Public Class frmErrorLog
                 grvwErrorLog.Columns("Version No").Width = 100
                 grvwErrorLog.Columns("Machine IP").Width = 150
                 grvwErrorLog.Columns("Error Source").Width = 100
+            Else
+                grConErrorLog.DataSource = moblanktable.DefaultView
             End If
 
             Dim lotbl As New DataTable
@@ -349,14 +351,14 @@ Public Class frmErrorLog
             lclink = lclink1.GetDefaultFolder(4) ' olFolderOutbox  
 
             mcTargetFile = Application.StartupPath & "\email\Errorlog.xls"
-            If Dir(mcTargetFile, vbDirectory) = "" Then
-                MkDir(mcTargetFile)
+            If Dir(Path.GetDirectoryName(mcTargetFile), vbDirectory) = "" Then
+                MkDir(Path.GetDirectoryName(mcTargetFile))
             End If
-            ' Sends to pcerrorrecepient and pcerrormsg, which DisplayErrors loads from tblerrors,
-            ' rather than to the text currently in the boxes.
-            lcCc = pcerrorrecepient
+            ' Sends to the address in the recipient box, with pcerrormsg, which DisplayErrors
+            ' loads from tblerrors, rather than the text currently in the message box.
+            lcCc = ctxtRecepient.Text.ToString.Trim
             lcStatus = False
-            ' An empty stored recipient leaves lcStatus False, so nothing is sent.
+            ' An empty recipient leaves lcStatus False, so nothing is sent.
             If Len(Trim(lcCc)) > 0 Then
                 ' Dir returns the bare file name, so the full path is rebuilt below; if the export
                 ' is missing, lcStatus stays False and the failure message is shown.
@@ -376,7 +378,7 @@ Public Class frmErrorLog
                     ' and Next steps past it. For "a@x,b@y;c@z" the pieces are "a@x" (i from 1 to
                     ' 4), "b@y" (5 to 8) and "c@z" from 9 to the end.
                     For i = 1 To Len(lcCc)
-                        If InStr(i, lcCc, ",") > 0 Then
+                        If InStr(i, lcCc, ",") > 0 And (InStr(i, lcCc, ";") = 0 Or InStr(i, lcCc, ",") < InStr(i, lcCc, ";")) Then
                             lcStr = Mid(lcCc, i, InStr(i, lcCc, ",") - i)
                             Dim lcclink = cmpost.Recipients.Add(lcStr)
                             i = InStr(i, lcCc, ",")
