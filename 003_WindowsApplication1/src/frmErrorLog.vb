@@ -65,9 +65,9 @@ Public Class frmErrorLog
     End Property
 
     Private Sub frmErrorLog_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is cancelled unless cmdExit set mblnIsFormClosing. UnloadChildForm still runs on
+        ' A user close is cancelled unless cmdExit set mblnIsFormClosing. UnloadChildForm still runs on
         ' every attempt, including cancelled ones.
-        If mblnIsFormClosing = False Then
+        If mblnIsFormClosing = False AndAlso e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
             e.Cancel = True
         End If
         ModuleGlobal.UnloadChildForm()
@@ -153,12 +153,14 @@ Public Class frmErrorLog
                 grvwErrorLog.Columns("Type").Width = 100
                 grvwErrorLog.Columns("Username").Width = 150
                 grvwErrorLog.Columns("Validation").Width = 100
+            Else
+                grConErrorLog.DataSource = ListeMailAddress.DefaultView
             End If
 
 
             Dim dtbluserdetails As New DataTable
-            ' Query 2 supplies the user's details. The send step reads the globals set here, not
-            ' the text boxes.
+            ' Query 2 supplies the user's details. The send step reads the recipients from the
+            ' recipient box and the To line from the globals set here.
             lstrResult = myUtilclass.getErrorlog(ModuleGlobal.gstrLoginId, 2, "", "", ModuleGlobal.gstrProvider)
             dtbluserdetails = ModuleDataAccess.GetDataTable(lstrResult, ModuleGlobal.gstrDbUser, ModuleGlobal.gstrDbPassword, ModuleGlobal.garrConnection(0), strError, ModuleGlobal.gstrProvider)
 
@@ -190,10 +192,10 @@ Public Class frmErrorLog
                 frmCCM.mnuErrorLog.Enabled = True
                 mobjCls = Nothing
                 mdtblLog = Nothing
+                Me.Close()
                 Me.Dispose(True)
                 GC.Collect()
                 GC.SuppressFinalize(Me)
-                Me.Close()
             End If
         Catch ex As Exception
             ModuleGlobal.HandleError(ex, Me)
@@ -332,10 +334,10 @@ Public Class frmErrorLog
 
             mstrAttachPath = Application.StartupPath & "\Tempmailattach\ErrorLog.xls"
 
-            If Dir(mstrAttachPath, FileAttribute.Directory) = "" Then
-                MkDir(mstrAttachPath)
+            If Dir(Path.GetDirectoryName(mstrAttachPath), FileAttribute.Directory) = "" Then
+                MkDir(Path.GetDirectoryName(mstrAttachPath))
             End If
-            strEmailSend = ModuleGlobal.gstrUserEmail
+            strEmailSend = Me.ctxtRecepient.Text
             bsflag = False
             Dim strEmails As String = Trim(strEmailSend)
 
@@ -346,12 +348,12 @@ Public Class frmErrorLog
                     mailobj1 = ObjCCMail.CreateItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem)
                     mailobj1.Subject = "Error Log Report"
                     ' The To line takes gstrCSPhoneNumber, which DisplayErrors filled from the
-                    ' CSPhoneNumber column; the addresses from gstrUserEmail are added as further
+                    ' CSPhoneNumber column; the addresses from the recipient box are added as further
                     ' recipients below.
                     mailobj1.To = ModuleGlobal.gstrCSPhoneNumber
                     objAttachments = mailobj1.Attachments
                     objAttachments.Add(mstrAttachPath, , 1, "ErrorLog")
-                    ' Worked example for gstrUserEmail = "a@x;b@y". CCcount 1 finds ";" at 4, adds
+                    ' Worked example for a recipient of "a@x;b@y". CCcount 1 finds ";" at 4, adds
                     ' "a@x" and jumps to 4; Next makes it 5, no separator remains, so "b@y" is
                     ' added and the loop ends. ";" is searched before vbCr, so CR splitting only
                     ' applies after the last ";".
@@ -382,7 +384,7 @@ Public Class frmErrorLog
                 End If
             End If
             ' The send is recorded only when a mail item was created and sent, that is when
-            ' gstrUserEmail is non-empty and the exported file exists.
+            ' the recipient box is non-empty and the exported file exists.
             If bsflag = True Then
                 Dim Result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Messege sent to Customer Services", "Error in " & Text, MessageBoxButtons.OK)
                 getErrorMsg()
