@@ -100,7 +100,7 @@ Partial Public Class frmExpincome
             For Each BarManagar As Object In BarManagerExpData.Items
                 ' Items with an empty tag keep their state. Of the tagged items, only miEDelete is
                 ' disabled.
-                If Not BarManagar.Tag.ToString = "" Then
+                If BarManagar.Tag IsNot Nothing AndAlso Not BarManagar.Tag.ToString = "" Then
                     If BarManagar.Tag = "miEDelete" Then
                         BarManagar.Enabled = False
                     Else
@@ -158,9 +158,9 @@ Partial Public Class frmExpincome
     End Sub
 
     Private Function CheckValidation(ByVal sender As Object, ByVal cp_lcFormat As String) As Boolean
-        ' Only an empty-string firm value counts as no firm. cp_lcFormat names the dependent field
+        ' Only a missing or empty-string firm value counts as no firm. cp_lcFormat names the dependent field
         ' in the tooltip.
-        If leFirmname.EditValue.Equals(String.Empty) Then
+        If leFirmname.EditValue Is Nothing OrElse leFirmname.EditValue.Equals(String.Empty) Then
             sender.Focus()
             loToolTip.ShowToolTip(leFirmname, "Please select a firm first. " & cp_lcFormat & " is not empty!!!", Nothing, ToolTipLocation.LeftCenter, True)
             Return False
