@@ -82,8 +82,8 @@ Partial Public Class frmExpincome
         If Not TryCast(sender, CheckEdit).Checked Then
             chkSelectAll2.Checked = False
         ElseIf TryCast(sender, CheckEdit).Checked Then
-            ' Select-all is ticked only when the included count equals the grid's data row count.
-            If GetCountRecordSelected() = grvwclientlst.DataRowCount Then chkSelectAll2.Checked = True
+            ' Select-all is ticked only when the included count equals the bound table's row count.
+            If GetCountRecordSelected() = TryCast(grconclientlst.DataSource, DataTable).Rows.Count Then chkSelectAll2.Checked = True
         End If
         AddHandler chkSelectAll2.CheckedChanged, AddressOf chkSelectAll2_CheckedChanged
 
@@ -174,6 +174,7 @@ Partial Public Class frmExpincome
     Private Property mnselectall As String
     Private Property mcfileClient As String
     Private mGenFileResult As String
+    Private mClientFileWritten As Boolean
 
     Private Property FileNameExt As Object
         Get
@@ -229,6 +230,7 @@ Partial Public Class frmExpincome
             ' The selection file is written before the confirmation, so it is rewritten even when
             ' the user answers No or Cancel.
             writetxtClientSelect()
+            If Not mClientFileWritten Then Return
 
             Dim res As String = DevExpress.XtraEditors.XtraMessageBox.Show("Do you want to export data?", "Export" & Text(), MessageBoxButtons.YesNoCancel)
             Select Case res
@@ -273,6 +275,7 @@ Partial Public Class frmExpincome
                         .CheckFileExists = False
                         .CheckPathExists = True
                         Dim resDlg As DialogResult = .ShowDialog
+                        If resDlg <> DialogResult.OK Then Exit Sub
                     End With
                     If frmMain.Cmdlg.FileName = "" Then Exit Sub
                     gFilename = frmMain.Cmdlg.SafeFileName
@@ -280,11 +283,13 @@ Partial Public Class frmExpincome
                     retrieveFile1 = frmMain.Cmdlg.FileName
                     If gFilename = "" Then Exit Sub
                     ' The paths are compared without regard to case. When the user picks another
-                    ' location, the generated file is copied there and then deleted. When the
+                    ' location, the generated file is copied there and deleted once the copy succeeds. When the
                     ' paths match, it is left where it is.
                     If LCase(FileNameExt) <> LCase(retrieveFile1) Then
                         Dim resCopy As Boolean = CopyFile(FileNameExt, retrieveFile1)
-                        Dim resDelete As Boolean = DeleteFile(FileNameExt)
+                        If resCopy Then
+                            Dim resDelete As Boolean = DeleteFile(FileNameExt)
+                        End If
                         aborted = True
                     End If
                     Dim tmpstr As String
@@ -300,6 +305,7 @@ Partial Public Class frmExpincome
     End Sub
     Private Sub writetxtClientSelect()
         Try
+            mClientFileWritten = False
             Dim msg As String = ""
             Dim fields As String
             Dim strdirectory As String = ""
@@ -309,7 +315,7 @@ Partial Public Class frmExpincome
             mcfileClient = "exportclient" & msg
             ' False overwrites any existing file of this name. Encoding.Default is the system ANSI
             ' code page. The folder is the same gstrSDrive1 passed to UploadFile.
-            Dim files As New StreamWriter(gstrSDrive1 & "\" & mcfileClient, False, System.Text.Encoding.Default)
+            Using files As New StreamWriter(gstrSDrive1 & "\" & mcfileClient, False, System.Text.Encoding.Default)
             Dim tmp As Integer
             tmp = grvwclientlst.FocusedRowHandle
             For i = 0 To (grvwclientlst.RowCount - 1)
@@ -326,10 +332,12 @@ Partial Public Class frmExpincome
 
             files.WriteLine("end#")
             files.Close()  '----- closing the file
+            End Using
+            mClientFileWritten = True
 
         Catch ex As Exception
-            ' The error is shown here and not rethrown, so btnexport_Click goes on to the export
-            ' prompt.
+            ' The error is shown here and not rethrown; btnexport_Click stops when the file was
+            ' not written.
             Dim res As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             Exit Sub
