@@ -56,8 +56,9 @@ Partial Public Class frmExpincome
         Dim dc As New DataColumn(dt.Columns(CC2_COL.COL_CHECK).ColumnName, dt.Columns(CC2_COL.COL_CHECK).DataType)
         dc.DefaultValue = mVal
         dt.Columns.Remove(dt.Columns(CC2_COL.COL_CHECK).ColumnName)
-        ' The re-added column ends up last in the table.
+        ' The re-added column is put back at its original position in the table.
         dt.Columns.Add(dc)
+        dc.SetOrdinal(CC2_COL.COL_CHECK)
         grconclientlst.DataSource = dt
         grconclientlst.RefreshDataSource()
         Call GrdClientView()
