@@ -60,8 +60,13 @@ Partial Public Class frmFatcaDetailsExport
             WaitForm.Instance("Loading...") = True
 
             Dim lcSql As String
-            lcSql = GetRefreshQuery()
-            Dim loDt As DataTable = GetDataTable(lcSql)
+            Dim loDt As DataTable = Nothing
+            Try
+                lcSql = GetRefreshQuery()
+                loDt = GetDataTable(lcSql)
+            Finally
+                WaitForm.Instance("Loading...") = False
+            End Try
 
             If loDt IsNot Nothing AndAlso loDt.Rows.Count > 0 Then
                 grvConFatcaExport.DataSource = loDt
@@ -71,7 +76,6 @@ Partial Public Class frmFatcaDetailsExport
                 Exit Sub
             End If
 
-            WaitForm.Instance("Loading...") = False
             ' A new grid holds no picks, so the running count restarts at zero.
             lblcount.Text = "0"
             selectcount = 0
@@ -166,10 +170,6 @@ Partial Public Class frmFatcaDetailsExport
             loparamdetail = New ArrayList
             Dim strdetail As String = String.Empty
 
-            ' The file is overwritten, not appended to, and is written in the system ANSI code
-            ' page.
-            Dim sw As StreamWriter = New StreamWriter(gcLocalOutPutFolder & "/" & csvExportdetailfilename, False, System.Text.Encoding.Default)
-
             '*****Remove Grid Filters
             Me.grvwFatcaExport.CloseEditor
             ' Committing the open cell edit makes the check just ticked count toward Select.
@@ -188,6 +188,7 @@ Partial Public Class frmFatcaDetailsExport
                 Exit Sub
             End If
 
+            selectcount = 0
             With Me.grvwFatcaExport
                 Dim currentrow As Integer = Me.grvwFatcaExport.FocusedRowHandle
                 For x As Integer = 0 To Me.grvwFatcaExport.RowCount - 1
@@ -213,6 +214,9 @@ Partial Public Class frmFatcaDetailsExport
                 Exit Sub
             End If
 
+            ' The file is overwritten, not appended to, and is written in the system ANSI code
+            ' page.
+            Using sw As StreamWriter = New StreamWriter(gcLocalOutPutFolder & "/" & csvExportdetailfilename, False, System.Text.Encoding.Default)
             With Me.grvwFatcaExport
                 Dim currentrow As Integer = Me.grvwFatcaExport.FocusedRowHandle
 
@@ -233,6 +237,7 @@ Partial Public Class frmFatcaDetailsExport
             ' "99~" is written after the last client as the closing record.
             sw.WriteLine("99~")
             sw.Close()
+            End Using
 
             ' The upload must succeed before the procedure runs, since the procedure reads the
             ' file named in icImportFile.
@@ -300,10 +305,10 @@ Partial Public Class frmFatcaDetailsExport
                                 End If
                                 .CheckFileExists = False
                                 .CheckPathExists = True
-                                .ShowDialog()
+                                If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
                             End With
 
-                            ' A cancelled dialog leaves the file name empty.
+                            ' An empty file name ends the export.
                             If frmMenu.Cmdlg.FileName = "" Then Exit Sub
                             Dim lcsafiles = frmMenu.Cmdlg.SafeFileName
                             If chkpoagurdian.Checked = True Then
@@ -332,9 +337,10 @@ Partial Public Class frmFatcaDetailsExport
                     mThreadExport.Start()
 
                 Catch ex As Exception
-                    ' Errors from the procedure are stored in pcThreadErrmsg and are not shown
+                    ' Errors from the procedure are stored in pcThreadErrmsg and are shown
                     ' here.
                     pcThreadErrmsg = ex.Message
+                    CatchOperations(ex, Me)
                 End Try
             Else
                 lblcount.Text = "0"
