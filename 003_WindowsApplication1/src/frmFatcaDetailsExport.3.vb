@@ -216,6 +216,7 @@ Partial Public Class frmFatcaDetailsExport
             If dtResult IsNot Nothing AndAlso dtResult.Rows.Count > 0 Then
                 grvConFatcaExport.DataSource = dtResult
             Else
+                WaitForm.Instance("<wait form key>", Nothing) = False
                 XtraMessageBox.Show("<no records message>", "<caption> " & Me.Text, Windows.Forms.MessageBoxButtons.OK)
                 Exit Sub
             End If
@@ -231,6 +232,7 @@ Partial Public Class frmFatcaDetailsExport
             ' The counter is reset on every successful refresh.
             InsertInTempTable = 0
         Catch ex As Exception
+            WaitForm.Instance("<wait form key>", Nothing) = False
             WriteAndShowErrMsg(ex, Me)
         End Try
     End Sub
