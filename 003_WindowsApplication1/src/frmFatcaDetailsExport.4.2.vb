@@ -63,6 +63,7 @@ Partial Public Class frmFatcaDetailsExport
             With grvwFatcaExport
                 Dim lcInt_focusedrowindex As Integer = grvwFatcaExport.FocusedRowHandle
 
+                selectcount = 0
                 For lnCtr As Integer = 0 To grvwFatcaExport.RowCount - 1 Step 1
 
                     ' Rows are counted only when select-all is checked or unchecked. An
@@ -185,7 +186,7 @@ Partial Public Class frmFatcaDetailsExport
                         Cmdlg.FileName = lcExportFullFilePath
                         Cmdlg.CheckFileExists = False
                         Cmdlg.CheckPathExists = True
-                        Cmdlg.ShowDialog()
+                        If Cmdlg.ShowDialog() <> DialogResult.OK Then Exit Sub
                         Cmdlg = Nothing
 
                         If frmMenu.Cmdlg.FileName = "" Then Exit Sub
@@ -225,9 +226,12 @@ Partial Public Class frmFatcaDetailsExport
                     grvwFatcaExport.OptionsBehavior.Editable = False
                     grvwTempTable.OptionsView.ShowGroupPanel = False
                 Catch ex As Exception
-                    ' Failures from the procedure, dialog or download are only stored here and are
-                    ' not shown to the user.
+                    ' Failures from the procedure, dialog or download are stored here and are
+                    ' shown to the user.
                     pcThreadErrmsg = ex.Message
+                    Me.lblcount.Text = "0"
+                    selectcount = 0
+                    Call CatchOperations(ex, Me)
                 End Try
             Else
                 Me.lblcount.Text = "0"
@@ -236,6 +240,8 @@ Partial Public Class frmFatcaDetailsExport
 
         Catch ex As Exception
             Call CatchOperations(ex, Me)
+        Finally
+            If loFile IsNot Nothing Then loFile.Close()
         End Try
     End Sub
     Private Sub setTreadgrid()
@@ -282,7 +288,7 @@ Partial Public Class frmFatcaDetailsExport
         Cmdlg.FileName = lcFileName
         Cmdlg.CheckFileExists = False
         Cmdlg.CheckPathExists = True
-        Cmdlg.ShowDialog()
+        If Cmdlg.ShowDialog() <> DialogResult.OK Then Exit Sub
         Cmdlg = Nothing
 
         If frmMenu.Cmdlg.FileName = "" Then Exit Sub
@@ -409,7 +415,7 @@ Partial Public Class frmFatcaDetailsExport
         '----------------------------------------------------------------------------------------------
         Try
             If grvwFatcaExport.RowCount = 0 Then
-                DevExpress.XtraEditors.XtraMessageBox.Show("No Record Selected", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                If chkselectall.Checked Then DevExpress.XtraEditors.XtraMessageBox.Show("No Record Selected", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                 ' Unchecking keeps select-all from standing on an empty grid.
                 chkselectall.Checked = False
                 Exit Sub
@@ -451,13 +457,13 @@ Partial Public Class frmFatcaDetailsExport
             End If
 
             If dteditStartOpening.DateTime.Date.CompareTo(dteditEndOpening.DateTime.Date).Equals(0) Then
-                ' The to_date mask expects dd/MM/yyyy, so the Date's string form under the current
-                ' culture must match it. Equal dates use "="; otherwise both ends of the range are
+                ' The to_date mask expects dd/MM/yyyy, so each Date is written in that form. Equal
+                ' dates use "="; otherwise both ends of the range are
                 ' inclusive.
-                lcAddlCondn = " and " + pcDateCol + " = to_date('" + dteditStartOpening.DateTime.Date + "','dd/MM/yyyy') "
+                lcAddlCondn = " and " + pcDateCol + " = to_date('" + dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) + "','dd/MM/yyyy') "
             Else
-                lcAddlCondn = " and " + pcDateCol + " >= to_date('" + dteditStartOpening.DateTime.Date + "','dd/MM/yyyy') " _
-                            + " and " + pcDateCol + " <=to_date('" + dteditEndOpening.DateTime.Date + "','dd/MM/yyyy') "
+                lcAddlCondn = " and " + pcDateCol + " >= to_date('" + dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) + "','dd/MM/yyyy') " _
+                            + " and " + pcDateCol + " <=to_date('" + dteditEndOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) + "','dd/MM/yyyy') "
             End If
 
             GetDateCondn = lcAddlCondn
