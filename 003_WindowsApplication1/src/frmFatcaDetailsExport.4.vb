@@ -34,7 +34,7 @@ Partial Public Class frmFatcaDetailsExport
 
             ' The file is created or overwritten here (append is False), in the system ANSI code
             ' page, before the firm and row checks below run.
-            Dim Wstream As New IO.StreamWriter(NCCMPath + "TaStorage\" & expo_fileauto, False, System.Text.Encoding.Default)
+            Using Wstream As New IO.StreamWriter(NCCMPath + "TaStorage\" & expo_fileauto, False, System.Text.Encoding.Default)
 
             ' Commits any checkbox still being edited, so the "Selected" values read below include
             ' the user's last click.
@@ -55,6 +55,7 @@ Partial Public Class frmFatcaDetailsExport
                 Dim emsg1 = XtraMessageBox.Show("No Submission Found!", "Client Level " & Me.Text, MessageBoxButtons.OK)
                 Exit Sub
             End If
+            intIncre = 0
             With grvwFatcaExport
                 Dim n As Integer = .FocusedRowHandle
                 For RowIndex = 0 To grvwFatcaExport.RowCount - 1
@@ -62,9 +63,7 @@ Partial Public Class frmFatcaDetailsExport
                     If chkselectall.CheckState = CheckState.Checked Or chkselectall.CheckState = CheckState.Unchecked Then
                         If grvwFatcaExport.GetRowCellValue(RowIndex, "Selected") = 1 Then
                             chkselectedclient.Checked = True
-                            ' intIncre is a form-level counter that is not zeroed at the start.
-                            ' Only the submission branches below reset it, so the count adds to
-                            ' whatever it already held.
+                            ' intIncre is a form-level counter, zeroed before this loop.
                             intIncre = intIncre + 1
                         ElseIf intIncre = 0 Then
                             ' The single-client flag is cleared only while no selected row has
@@ -89,8 +88,8 @@ Partial Public Class frmFatcaDetailsExport
                     If grvwFatcaExport.GetRowCellValue(RowIndex, "Selected") = 1 Then
                         line = ""
                         ' Values are written unquoted, each followed by a comma, e.g. "A123,F9,".
-                        ' A Nothing cell makes ToString throw, which reaches Manage_Error with the
-                        ' writer still open.
+                        ' A Nothing cell makes ToString throw, which reaches Manage_Error once the
+                        ' Using block has closed the writer.
                         line += .GetRowCellValue(RowIndex, "New Format Fatca Client Code").ToString() + ","
                         line += .GetRowCellValue(RowIndex, "Fatca Code").ToString() + ","
                         Wstream.WriteLine(line.ToString())
@@ -99,6 +98,7 @@ Partial Public Class frmFatcaDetailsExport
             End With
             Wstream.WriteLine("")
             Wstream.Close()
+            End Using
 
             ' Submission needs the CSV to be attached first. On failure the method stops and the
             ' count shown in lblcount is kept.
@@ -188,6 +188,7 @@ Partial Public Class frmFatcaDetailsExport
                         dsFatca.Clear()
                     Catch ex As Exception
                         strErrorMsg = ex.Message
+                        Manage_Error(ex, Me)
                     End Try
                 Else
                     lblcount.Text = "0"
@@ -242,8 +243,8 @@ Partial Public Class frmFatcaDetailsExport
                                 ' The proposed save name is cut from the text after the first "Go
                                 ' to", ending before the next "Go to". Without a second marker the
                                 ' Mid length is negative and throws, which the inner Catch
-                                ' absorbs.
-                                expo_file = Trim(Mid(msgText, intStartpos + 1))
+                                ' reports.
+                                expo_file = Trim(Mid(msgText, intStartpos + Len("Go to")))
                                 intStartpos = InStr(expo_file, "Go to")
                                 expo_file = Trim(Mid(expo_file, 1, intStartpos - 1))
                             Else
@@ -291,6 +292,7 @@ Partial Public Class frmFatcaDetailsExport
                         dsFatca.Clear()
                     Catch ex As Exception
                         strErrorMsg = ex.Message
+                        Manage_Error(ex, Me)
                     End Try
                 Else
                     lblcount.Text = "0"
@@ -390,6 +392,7 @@ Partial Public Class frmFatcaDetailsExport
                         dsFatca.Clear()
                     Catch ex As Exception
                         strErrorMsg = ex.Message
+                        Manage_Error(ex, Me)
                     End Try
                 Else
                     lblcount.Text = "0"
