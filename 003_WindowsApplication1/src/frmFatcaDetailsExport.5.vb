@@ -17,6 +17,7 @@ Partial Public Class frmFatcaDetailsExport
 
 #Region "test"
     Sub frmexportXMLREPORT()
+        Dim fs As StreamWriter = Nothing
         Try
 
             Dim p_file As String = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4639738)
@@ -43,7 +44,7 @@ Partial Public Class frmFatcaDetailsExport
 
             ' Append is False, so an existing file of the same name is overwritten.
             ' Encoding.Default writes in the system ANSI code page.
-            Dim fs As New StreamWriter(GF.MYDOCUMENT + A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(63866) + filenameToWrite, False, Encoding.Default)
+            fs = New StreamWriter(GF.MYDOCUMENT + A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(63866) + filenameToWrite, False, Encoding.Default)
 
             ' CloseEditor posts a pending checkbox edit to the row, so GetRowCellValue reads
             ' the tick the user just made.
@@ -65,6 +66,7 @@ Partial Public Class frmFatcaDetailsExport
                 Dim mResult As DialogResult = XtraMessageBox.Show(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2824687), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1127371) + Me.Text, MessageBoxButtons.OK)
                 Exit Sub
             End If
+            cnt = 0
             With grvwFatcaExport
                 Dim curRow As Integer = grvwFatcaExport.FocusedRowHandle
                 For lxi As Integer = 0 To grvwFatcaExport.RowCount - 1
@@ -74,9 +76,8 @@ Partial Public Class frmFatcaDetailsExport
                     If chkselectall.CheckState = CheckState.Checked Or chkselectall.CheckState = CheckState.Unchecked Then
                         If grvwFatcaExport.GetRowCellValue(lxi, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1213572)) = 1 Then
                             chkselectedclient.Checked = True
-                            ' cnt is a field. It is reset only when the user declines the job
-                            ' or a dataset comes back, so every other exit keeps the earlier
-                            ' count.
+                            ' cnt is a field. It is reset before this loop, so each run
+                            ' counts afresh.
                             cnt = cnt + 1
                         Else
                             If cnt = 0 Then
@@ -147,7 +148,7 @@ Partial Public Class frmFatcaDetailsExport
                 .Add(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4640978) & leReportType.EditValue.ToString.Trim)
             End With
             'ef output parameter
-            outParamQuery = outParamQuery + A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4639918)
+            outParamQuery = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4639918)
             outParamQuery = outParamQuery + A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4640288)
             ar_talenoutparam.Add(outParamQuery)
 
@@ -206,6 +207,9 @@ Partial Public Class frmFatcaDetailsExport
                             .CheckFileExists = False
                             .CheckPathExists = True
                             Dim dlgResult As DialogResult = .ShowDialog()
+                            If dlgResult <> System.Windows.Forms.DialogResult.OK Then
+                                Exit Sub
+                            End If
                         End With
                         If frmMDI.Cmdlg.FileName = "" Then
                             Exit Sub
@@ -221,15 +225,20 @@ Partial Public Class frmFatcaDetailsExport
 
                         ' The same Strings member is called by name on both the source path
                         ' and the chosen path. The copy runs only when the two results differ.
-                        ' The success message below is shown either way.
+                        ' The success message below is shown when the copy succeeds or no
+                        ' copy is needed.
                         If GetType(Strings).InvokeMember(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1210147), BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {PathName}) <> GetType(Strings).InvokeMember(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1210147), BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {CMD}) Then
                             Dim isCopied As Boolean = GF.CopyExportedFile(PathName, CMD)
                             Dim isChecked As Boolean = GF.CheckIfExportedFileExist(PathName)
+                            isExport = isCopied
+                        Else
                             isExport = True
                         End If
 
-                        Dim sucessmsg As String = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1865470) + PathName + A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1865481) + CMD
-                        XtraMessageBox.Show(Me, sucessmsg, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1127371) + Me.Text)
+                        If isExport Then
+                            Dim sucessmsg As String = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1865470) + PathName + A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1865481) + CMD
+                            XtraMessageBox.Show(Me, sucessmsg, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1127371) + Me.Text)
+                        End If
 
 
                     End If
@@ -248,13 +257,18 @@ Partial Public Class frmFatcaDetailsExport
                     ar_talenparam.Clear()
                 End If
             Catch ex As Exception
-                ' Errors from the job and save steps are kept in ErrDesc0 and are not passed
+                ' Errors from the job and save steps are kept in ErrDesc0 and are passed
                 ' to SLSLogError.
                 ErrDesc0 = ex.Message
+                GF.SLSLogError(ex, Me)
             End Try
 
         Catch ex As Exception
             GF.SLSLogError(ex, Me)
+        Finally
+            If fs IsNot Nothing Then
+                fs.Close()
+            End If
         End Try
 
     End Sub
