@@ -370,12 +370,12 @@ Partial Public Class frmFatcaDetailsExport
                         If dteditStartOpening.DateTime.Date.Equals(dteditEndOpening.DateTime.Date) = True Then
                             ' Formatting the column with dd/MM/yyyy and parsing it back drops the
                             ' time of day, so the comparison is by calendar day. The picker date
-                            ' is turned into text by the workstation's regional format, and
-                            ' to_date reads it correctly only when that format is day/month/year.
-                            strQuery = strQuery & " and to_date(to_char(tblclmast.Dtransmitdate,'dd/MM/yyyy'),'dd/MM/yyyy') = to_date('" & dteditStartOpening.DateTime.Date & "','dd/MM/yyyy') "
+                            ' is written as day/month/year text whatever the workstation's
+                            ' regional format, so it matches the to_date mask.
+                            strQuery = strQuery & " and to_date(to_char(tblclmast.Dtransmitdate,'dd/MM/yyyy'),'dd/MM/yyyy') = to_date('" & dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
                         Else
-                            strQuery = strQuery & " and to_date(to_char(tblclmast.Dtransmitdate,'dd/MM/yyyy'),'dd/MM/yyyy') >= to_date('" & dteditStartOpening.DateTime.Date & "','dd/MM/yyyy') "
-                            strQuery = strQuery & " and to_date(to_char(tblclmast.Dtransmitdate,'dd/MM/yyyy'),'dd/MM/yyyy') <= to_date('" & dteditEndOpening.DateTime.Date & "','dd/MM/yyyy') "
+                            strQuery = strQuery & " and to_date(to_char(tblclmast.Dtransmitdate,'dd/MM/yyyy'),'dd/MM/yyyy') >= to_date('" & dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                            strQuery = strQuery & " and to_date(to_char(tblclmast.Dtransmitdate,'dd/MM/yyyy'),'dd/MM/yyyy') <= to_date('" & dteditEndOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
                         End If
                     End If
                     ' Guardian and POA rows carry nholder 4, 5 and 6. This order therefore lists
@@ -417,10 +417,10 @@ Partial Public Class frmFatcaDetailsExport
                         strQuery = strQuery & OnlyUnExportedClient()
                         If dteditStartOpening.Text.Trim.Equals(String.Empty) = False AndAlso dteditEndOpening.Text.Trim.Equals(String.Empty) = False Then
                             If dteditStartOpening.DateTime.Date.Equals(dteditEndOpening.DateTime.Date) = True Then
-                                strQuery = strQuery & " and to_date(to_char(tblclmast.daccountopendon,'dd/MM/yyyy'),'dd/MM/yyyy') = to_date('" & dteditStartOpening.DateTime.Date & "','dd/MM/yyyy') "
+                                strQuery = strQuery & " and to_date(to_char(tblclmast.daccountopendon,'dd/MM/yyyy'),'dd/MM/yyyy') = to_date('" & dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
                             Else
-                                strQuery = strQuery & " and to_date(to_char(tblclmast.daccountopendon,'dd/MM/yyyy'),'dd/MM/yyyy') >= to_date('" & dteditStartOpening.DateTime.Date & "','dd/MM/yyyy') "
-                                strQuery = strQuery & " and to_date(to_char(tblclmast.daccountopendon,'dd/MM/yyyy'),'dd/MM/yyyy') <= to_date('" & dteditEndOpening.DateTime.Date & "','dd/MM/yyyy') "
+                                strQuery = strQuery & " and to_date(to_char(tblclmast.daccountopendon,'dd/MM/yyyy'),'dd/MM/yyyy') >= to_date('" & dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                                strQuery = strQuery & " and to_date(to_char(tblclmast.daccountopendon,'dd/MM/yyyy'),'dd/MM/yyyy') <= to_date('" & dteditEndOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
                             End If
                         End If
                         ' Doubling single quotes keeps the firm value inside the SQL literal. The
@@ -449,10 +449,10 @@ Partial Public Class frmFatcaDetailsExport
                         strQuery = strQuery & OnlyUnExportedClient()
                         If dteditStartOpening.Text.Trim.Equals(String.Empty) = False AndAlso dteditEndOpening.Text.Trim.Equals(String.Empty) = False Then
                             If dteditStartOpening.DateTime.Date.Equals(dteditEndOpening.DateTime.Date) = True Then
-                                strQuery = strQuery & " and to_date(to_char(tblclmast.dmodifieddate,'dd/MM/yyyy'),'dd/MM/yyyy') = to_date('" & dteditStartOpening.DateTime.Date & "','dd/MM/yyyy') "
+                                strQuery = strQuery & " and to_date(to_char(tblclmast.dmodifieddate,'dd/MM/yyyy'),'dd/MM/yyyy') = to_date('" & dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
                             Else
-                                strQuery = strQuery & " and to_date(to_char(tblclmast.dmodifieddate,'dd/MM/yyyy'),'dd/MM/yyyy') >= to_date('" & dteditStartOpening.DateTime.Date & "','dd/MM/yyyy') "
-                                strQuery = strQuery & " and to_date(to_char(tblclmast.dmodifieddate,'dd/MM/yyyy'),'dd/MM/yyyy') <= to_date('" & dteditEndOpening.DateTime.Date & "','dd/MM/yyyy') "
+                                strQuery = strQuery & " and to_date(to_char(tblclmast.dmodifieddate,'dd/MM/yyyy'),'dd/MM/yyyy') >= to_date('" & dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                                strQuery = strQuery & " and to_date(to_char(tblclmast.dmodifieddate,'dd/MM/yyyy'),'dd/MM/yyyy') <= to_date('" & dteditEndOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
                             End If
                         End If
                         strQuery = strQuery & " and tblldcldetails.cfirmnumber =  '" & Replace(Convert.ToString(lefirm.EditValue), "'", "''") & "'"
@@ -466,10 +466,10 @@ Partial Public Class frmFatcaDetailsExport
             ' the table that LD_DataTable returns for the same query text.
             If Not moLDViewGrid Is Nothing Then
                 moLDViewGrid = LD_DataTable(strQuery, gcUserId, gcUserPass, gcDataString(0), strFlag)
-                ' With zero rows the grid keeps the DataSource it had before, so earlier results
-                ' stay on screen.
+                ' The grid is always bound, so an empty result clears earlier rows from the
+                ' screen.
+                grvConFatcaExport.DataSource = moLDViewGrid.DefaultView
                 If moLDViewGrid.Rows.Count > 0 Then
-                    grvConFatcaExport.DataSource = moLDViewGrid.DefaultView
                     grvwFatcaExport.OptionsBehavior.Editable = True
                     ' Repchkselect becomes the editor for the Select column, whose starting value
                     ' is 0 in every row.
