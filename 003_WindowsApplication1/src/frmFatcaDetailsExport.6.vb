@@ -44,7 +44,7 @@ Partial Public Class frmFatcaDetailsExport
                 XtraMessageBox.Show(Me, Trim(Mid(CAUSES, 3, InStr(CAUSES, "/F") - 3)), "Data Not Saved" + Text)
                 posFlag = InStr(CAUSES, "/F")
                 lenName = InStr(posFlag + 1, CAUSES, "/F") - posFlag
-                fltnm = Trim(Mid(CAUSES, posFlag + 1, lenName - 1))
+                fltnm = Trim(Mid(CAUSES, posFlag + 2, lenName - 2))
                 selcnt = Val(Trim(Mid(CAUSES, posFlag + lenName + 1)))
 
             Else
@@ -70,8 +70,8 @@ Partial Public Class frmFatcaDetailsExport
         Dim dlgRes As DialogResult = dialog.ShowDialog()
         dialog = Nothing
 
-        ' An empty file name ends the routine with no message.
-        If My.Forms.frmMain.Cmdlg.FileName = "" Then
+        ' A cancelled dialog or an empty file name ends the routine with no message.
+        If dlgRes <> DialogResult.OK OrElse My.Forms.frmMain.Cmdlg.FileName = "" Then
             Return
         End If
 
@@ -81,11 +81,13 @@ Partial Public Class frmFatcaDetailsExport
         If filname = "" Then
         Else
             ' The comparison ignores case, so differing letter case alone triggers no copy. When
-            ' the paths differ, the file is copied to the chosen path and the file at the export
-            ' path is deleted.
+            ' the paths differ, the file is copied to the chosen path and, once the copy succeeds,
+            ' the file at the export path is deleted.
             If UCase(EXPTDBPATH) <> UCase(EXPTDB) Then
                 Dim copied As Boolean = CopyExportFile(EXPTDBPATH, EXPTDB)
-                Dim ds As Boolean = DeleteExistingExcel(EXPTDBPATH)
+                If copied Then
+                    Dim ds As Boolean = DeleteExistingExcel(EXPTDBPATH)
+                End If
                 sucessfullyins = True
             End If
 
@@ -261,7 +263,7 @@ Partial Public Class frmFatcaDetailsExport
     ''' <summary>
     ''' Returns the SQL date condition. An empty start or end date gives "", which means no date
     ''' filter. Equal dates give one equality test; otherwise the range includes both ends. The date
-    ''' text comes from the current culture's format, which must match DD/MM/YYYY. After an
+    ''' text is written as DD/MM/YYYY whatever the current culture, to match the mask. After an
     ''' exception the function returns Nothing.
     ''' </summary>
     Private Function GETTOFROMDT(ByVal strFldName As String) As String
@@ -273,9 +275,9 @@ Partial Public Class frmFatcaDetailsExport
                 Exit Function
             End If
             If (dteditStartOpening.DateTime.Date.CompareTo(dteditEndOpening.DateTime.Date).Equals(0)) Then
-                strdtfilter = " AND " & strFldName & "=TO_DATE('" & dteditStartOpening.DateTime.Date & "','DD/MM/YYYY') "
+                strdtfilter = " AND " & strFldName & "=TO_DATE('" & dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','DD/MM/YYYY') "
             Else
-                strdtfilter = " AND " & strFldName & ">=TO_DATE('" & dteditStartOpening.DateTime.Date & "','DD/MM/YYYY') AND " & strFldName & "<=TO_DATE('" & dteditEndOpening.DateTime.Date & "','DD/MM/YYYY') "
+                strdtfilter = " AND " & strFldName & ">=TO_DATE('" & dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','DD/MM/YYYY') AND " & strFldName & "<=TO_DATE('" & dteditEndOpening.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','DD/MM/YYYY') "
             End If
             GETTOFROMDT = strdtfilter
         Catch ex As Exception
