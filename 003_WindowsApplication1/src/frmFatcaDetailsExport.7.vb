@@ -32,14 +32,17 @@ Partial Public Class frmFatcaDetailsExport
             strsql = objImportExport.getexportFatcadetails(gstrUserID, 2, lefirm.EditValue, chkpoagurdian.Checked, chkFATCAxmlExport.Checked, chkonlyunexpclient.Checked, chkmodifieddata.Checked, chkignoreinactiveclient.Checked, chkFATCAUSExport.Checked, ChkFATCANonUSExport.Checked, leReportType.EditValue, leEntityType.EditValue, dteditStartOpening.DateTime.Date, dteditEndOpening.DateTime.Date, chkEditEntireDt.Checked, gstrClientMachineInfo)
             tmpFatcaExportData = dbUtil.dbGetDataTable(strsql, gstrConnectionString, gstrDBName, gstrSchemaNames(0), strIn, gstrClientMachineInfo)
 
-            ' The grid is rebound only when rows come back. With no rows it keeps showing the
-            ' previous result.
+            ' The grid is rebound on every load. With no rows it shows an empty, read-only
+            ' result.
             If tmpFatcaExportData.Rows.Count > 0 Then
                 grvConFatcaExport.DataSource = tmpFatcaExportData.DefaultView
                 grvwFatcaExport.OptionsBehavior.Editable = True
                 ' The result must contain an Action column; otherwise the lookup gives Nothing and
                 ' the exception is handled below.
                 grvwFatcaExport.Columns("Action").ColumnEdit = repAccountHolderType
+            Else
+                grvConFatcaExport.DataSource = tmpFatcaExportData.DefaultView
+                grvwFatcaExport.OptionsBehavior.Editable = False
             End If
 
             Return strsql
