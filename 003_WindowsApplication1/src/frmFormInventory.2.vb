@@ -144,9 +144,8 @@ Partial Public Class frmFormInventory
 
             Dim oParameters As New ArrayList
 
-            WaitForm.Instance("loading", Me) = True
-
             If lcMessageString = vbYes Then
+                WaitForm.Instance("loading", Me) = True
                 Dim OreportParam As String
                 With oParameters
                     .Add("mode=Print")
@@ -216,10 +215,8 @@ Partial Public Class frmFormInventory
 
             dtinventorydetails = LD_BrowseGridReturnDataTable(getfrminventory(pcZensatroString, 2, "", "", pcZensatroBDir), pcZensatroUName, pcZensatroPassword, zensatroAuthen(0), lcReturnString, pcZensatroBDir)
             If Not dtinventorydetails Is Nothing Then
-                ' An empty or missing result leaves the navigator bound to its earlier data.
-                If dtinventorydetails.Rows.Count > 0 Then
-                    DNFillDisplayinventory.DataSource = dtinventorydetails.DefaultView
-                End If
+                ' A missing result leaves the navigator bound to its earlier data.
+                DNFillDisplayinventory.DataSource = dtinventorydetails.DefaultView
             End If
         Catch ex As Exception
             LD_ShowError(ex, Me)
