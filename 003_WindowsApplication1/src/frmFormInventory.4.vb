@@ -156,7 +156,7 @@ Partial Public Class frmFormInventory
             ' The number part keeps only digits and dots, and the prefix is what remains once
             ' digits are removed. For "AB0042" to "AB0100" the prefix is "AB" and the numbers are
             ' 42 and 100.
-            frmfrom = Regex.Replace(ntxtinvinwformfrom.Text, "[^0-9.]", "", RegexOptions.None, TimeSpan.FromSeconds(1))
+            frmfrom = Val(Regex.Replace(ntxtinvinwformfrom.Text, "[^0-9.]", "", RegexOptions.None, TimeSpan.FromSeconds(1)))
             frmto = Regex.Replace(sender.Text, "[^0-9.]", "", RegexOptions.None, TimeSpan.FromSeconds(1))
             formnoprefixfrom = Regex.Replace(ntxtinvinwformfrom.Text, "[0-9]", "", RegexOptions.None, TimeSpan.FromSeconds(1))
             formnoprefix = Regex.Replace(sender.Text, "[0-9]", "", RegexOptions.None, TimeSpan.FromSeconds(1))
@@ -192,7 +192,7 @@ Partial Public Class frmFormInventory
             For i As Integer = 0 To ntxtinvinwtotalforms.Text - 1
                 ' Zeros are added in front only when the current number has fewer digits than the
                 ' start number.
-                Dim iLen As Integer = Len(frmfrom.ToString().Trim())
+                Dim iLen As Integer = Len(Regex.Replace(ntxtinvinwformfrom.Text, "[^0-9.]", "", RegexOptions.None, TimeSpan.FromSeconds(1)).Trim())
                 Dim ilastform As Integer = Len(iform.ToString().Trim())
                 Dim icount As Integer = iLen - ilastform
                 Dim ipreForm As String = ""
@@ -265,7 +265,7 @@ Partial Public Class frmFormInventory
                     ntxtinvinwformfrom.Text = dt.Rows(0)("Vnfrmfrom").ToString()
                     ntxtinvinwformto.Text = dt.Rows(0)("Vnfrmto").ToString()
                     If ntxtinvinwformfrom.Text.Trim() <> "" And ntxtinvinwformto.Text.Trim() <> "" Then
-                        ntxtinvinwtotalforms.Text = Val(ntxtinvinwformto.Text) - Val(ntxtinvinwformfrom.Text) + 1
+                        ntxtinvinwtotalforms.Text = Val(Regex.Replace(ntxtinvinwformto.Text, "[^0-9.]", "", RegexOptions.None, TimeSpan.FromSeconds(1))) - Val(Regex.Replace(ntxtinvinwformfrom.Text, "[^0-9.]", "", RegexOptions.None, TimeSpan.FromSeconds(1))) + 1
                     End If
                 End If
             End If
