@@ -58,7 +58,7 @@ Partial Public Class frmFormInventory
 
             ' The cell text is converted to a number for this test, so only rows whose good-or-bad
             ' value reads as 1 are checked further.
-            If grvwinventory.GetRowCellValue(grvwinventory.FocusedRowHandle, GlobalVariables.ClassSetting.SettingValueTable(payoutgoodorbad)).ToString() = 1 Then ' if good 
+            If Val(Convert.ToString(grvwinventory.GetRowCellValue(grvwinventory.FocusedRowHandle, GlobalVariables.ClassSetting.SettingValueTable(payoutgoodorbad)))) = 1 Then ' if good 
 
                 ' A good mark may stay only on a row with a blank payout and the status
                 ' "Non-Existing in Inventory". Option Compare Text makes that status match ignore
@@ -189,6 +189,7 @@ Partial Public Class frmFormInventory
     Private Sub DNFillDisplayinventory_ButtonClick1(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.NavigatorButtonClickEventArgs) Handles DNFillDisplayinventory.ButtonClick
 
         Try
+            If pubflag <> "" Then Exit Sub ' to stop further action if save new
             Dim ipos As Integer = DNFillDisplayinventory.Position
             Select Case e.Button.ButtonType.ToString()
                 Case GlobalVariables.ClassSetting.SettingValueTable(keyaddtonavigateon)
