@@ -176,11 +176,11 @@ Public Class frmFormInventory
 
             lcMessageBoxValue = XtraMessageBox.Show("Do You Want To Delete", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNoCancel)
 
-            mcUact = "D"
 
             Dim loArrayList As New ArrayList
-            WaitForm.Instance("Deleting...", Me) = True
             If lcMessageBoxValue = vbYes Then
+                mcUact = "D"
+                WaitForm.Instance("Deleting...", Me) = True
                 With loArrayList
                     .Add("Oresult" & gcFldDelimiter & "O" & gcFldDelimiter & "C" & gcRowDelimiter)
                     .Add("icUact" & gcFldDelimiter & "I" & gcFldDelimiter & "C" & gcFldDelimiter & mcUact)
@@ -200,6 +200,9 @@ Public Class frmFormInventory
                 Dim lcRetVal As String = ""
                 lcRetVal = ""
                 lcRetVal = ModDataCall.LD_ExecProcedure("ZENSATRO.SP_FORMINWARD", loArrayList, gcUserId, gcUserPass, gcDataString(0), 1)
+                If Not lcRetVal.Substring(0, 2) = "99" Then
+                    XtraMessageBox.Show(lcRetVal.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                End If
                 Call refreshForm()
             ElseIf lcMessageBoxValue = vbNo Then
                 Exit Sub
@@ -227,6 +230,7 @@ Public Class frmFormInventory
             ctxtinvinwdoctype.Enabled = False
             ntxtinvinwtotalforms.Enabled = False
             ntxtinvinwardno.Enabled = False
+            DNFillDisplayinventory.Enabled = False
             grvwinventory.OptionsBehavior.Editable = True
         Catch ex As Exception
             Call generalmodule.CatchOperations(ex, Me)
@@ -244,9 +248,7 @@ Public Class frmFormInventory
             lcquerystring = lcquerystring + " from tblinventory order by tblinventory.nserialno "
             moInventorytable = ModDataCall.LD_DataTable(lcquerystring, gcUserId, gcUserPass, gcDataString(0), lcmsgvalue)
             If Not moInventorytable Is Nothing Then
-                If moInventorytable.Rows.Count > 0 Then
-                    DNFillDisplayinventory.DataSource = moInventorytable.DefaultView
-                End If
+                DNFillDisplayinventory.DataSource = moInventorytable.DefaultView
             End If
         Catch ex As Exception
             Call generalmodule.CatchOperations(ex, Me)
@@ -342,7 +344,7 @@ Public Class frmFormInventory
                 Me.ctxtinvinwseries.Focus()
                 Exit Sub
             End If
-            If Val(ntxtinvinwformfrom.Text) > Val(ntxtinvinwformto.Text) Then
+            If Val(Regex.Replace(ntxtinvinwformfrom.Text, "[^\d]", "")) > Val(Regex.Replace(ntxtinvinwformto.Text, "[^\d]", "")) Then
                 XtraMessageBox.Show("Form Start Number can not be greater than Form End Number", "ZENSATRO - " & Me.Text)
                 Me.ntxtinvinwformfrom.Text = ""
                 Me.ntxtinvinwformfrom.Focus()
@@ -383,8 +385,8 @@ Public Class frmFormInventory
                 Exit Sub
             End If
             Dim loArrayList As New ArrayList
-            WaitForm.Instance("Saving...", Me) = True
             If lcMessageBoxValue = vbYes Then
+                WaitForm.Instance("Saving...", Me) = True
 
                 With loArrayList
                     ' Each parameter string holds a name, direction (I/O), type (C/N/D) and value,
@@ -703,6 +705,7 @@ Public Class frmFormInventory
         If mcUact = "" Then
             Exit Sub
         End If
+        Try
 
         If Not sender.text.trim = "" Then
             Dim lcStart As Integer = 0
@@ -733,9 +736,9 @@ Public Class frmFormInventory
                 Exit Sub
             End If
 
-            ' Only a difference above 10000 is rejected, so 1 to 10001 still passes and yields
-            ' 10001 forms.
-            If Val(lcTo) - Val(lcStart) > 10000 Then
+            ' A difference of 10000 or more is rejected, so 1 to 10000 passes and yields
+            ' 10000 forms.
+            If Val(lcTo) - Val(lcStart) >= 10000 Then
                 XtraMessageBox.Show("Maximum 10000 forms allowed in One Entry", "ZENSATRO - " & Me.Text)
                 ntxtinvinwformto.Text = ""
                 Me.ntxtinvinwformto.Focus()
@@ -757,7 +760,7 @@ Public Class frmFormInventory
             ' Destroy set to 0.
             Dim Lcfromno As Integer = lcStart
             For lcJ As Integer = 0 To ntxtinvinwtotalforms.Text - 1
-                Dim leng1 As Integer = Len(lcStart.ToString.Trim)
+                Dim leng1 As Integer = Len(System.Text.RegularExpressions.Regex.Replace(ntxtinvinwformfrom.Text, "[^\d]", ""))
                 Dim leng As Integer = Len(Lcfromno.ToString.Trim)
                 Dim Lenmain As Integer = leng1 - leng
                 Dim lcString As String = ""
@@ -792,6 +795,9 @@ Public Class frmFormInventory
 
             Next lcJ
         End If
+        Catch ex As Exception
+            Call generalmodule.CatchOperations(ex, Me)
+        End Try
 
     End Sub
 
@@ -844,7 +850,7 @@ Public Class frmFormInventory
                     ntxtinvinwformfrom.Text = loDatatable.Rows(0).Item("FORMNOFROM").ToString
                     ntxtinvinwformto.Text = loDatatable.Rows(0).Item("FORMNOTO").ToString
                     If ntxtinvinwformfrom.Text.Trim <> "" And ntxtinvinwformto.Text.Trim <> "" Then
-                        ntxtinvinwtotalforms.Text = Val(ntxtinvinwformto.Text) - Val(ntxtinvinwformfrom.Text) + 1
+                        ntxtinvinwtotalforms.Text = Val(Regex.Replace(ntxtinvinwformto.Text, "[^\d]", "")) - Val(Regex.Replace(ntxtinvinwformfrom.Text, "[^\d]", "")) + 1
                     End If
 
                 End If
@@ -882,7 +888,7 @@ Public Class frmFormInventory
             ' Runs before the cell editor opens, so it sees the value from before this click. A
             ' Destroy tick is kept only on rows with no branch code and status UNUSED; on any
             ' other row it is reset to 0 and Remarks is locked.
-            If grvwinventory.GetRowCellValue(grvwinventory.FocusedRowHandle, "DEL").ToString = 1 Then
+            If grvwinventory.GetRowCellValue(grvwinventory.FocusedRowHandle, "DEL").ToString = 1 Or grvwinventory.GetRowCellValue(grvwinventory.FocusedRowHandle, "DEL").ToString = 0 Then
                 If grvwinventory.GetRowCellValue(grvwinventory.FocusedRowHandle, "CBRANCHCODE").ToString.Trim = "" And grvwinventory.GetRowCellValue(grvwinventory.FocusedRowHandle, "CSTATUS").ToString.Trim = "UNUSED" Then
                     GridColumn5.OptionsColumn.AllowEdit = True
 
@@ -890,6 +896,7 @@ Public Class frmFormInventory
                 Else
                     grvwinventory.SetRowCellValue(grvwinventory.FocusedRowHandle, "DEL", 0)
                     GridColumn5.OptionsColumn.AllowEdit = False
+                    e.Cancel = True
 
                 End If
             End If
