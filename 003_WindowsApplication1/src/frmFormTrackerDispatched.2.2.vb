@@ -120,7 +120,7 @@ Partial Public Class frmFormTrackerDispatched
         Try
             Dim rowhandle As Integer = grvwSelectedCourier.FocusedRowHandle
             ' A blank TranNo means the focused row was never saved, so there is nothing to edit.
-            If grvwSelectedCourier.GetRowCellValue(rowhandle, "TranNo").ToString.Trim <> "" Then
+            If Convert.ToString(grvwSelectedCourier.GetRowCellValue(rowhandle, "TranNo")).Trim <> "" Then
                 ' Tests the loaded table, not the grid, so editing needs records loaded from the
                 ' data source.
                 If moDataTable.Rows.Count > 0 Then
