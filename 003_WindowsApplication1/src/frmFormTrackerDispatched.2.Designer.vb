@@ -526,7 +526,7 @@ Partial Class frmFormTrackerDispatched
         Me.GridColumn8.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GridColumn8.AppearanceHeader.Options.UseFont = True
         Me.GridColumn8.Caption = "Doc Type"
-        Me.GridColumn8.FieldName = "Courier"
+        Me.GridColumn8.FieldName = "DOCTYPE"
         Me.GridColumn8.Name = "DOCTYPE"
         Me.GridColumn8.Visible = True
         Me.GridColumn8.VisibleIndex = 7
