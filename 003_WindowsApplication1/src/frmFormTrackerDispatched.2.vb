@@ -123,7 +123,7 @@ Partial Public Class frmFormTrackerDispatched
 
             ' A blank CheckBox value counts as not selected and shows msgCheckoption without
             ' changing the mode.
-            If grvwSelectedCourier.GetRowCellValue(rowindex, "CheckBox").ToString.Trim <> "" Then
+            If grvwSelectedCourier.GetRowCellValue(rowindex, "CheckBox").ToString.Trim <> "" AndAlso grvwSelectedCourier.GetRowCellValue(rowindex, "CheckBox").ToString.Trim <> "0" Then
                 ' Edit mode needs rsupdate to hold rows; otherwise ERR0012 is shown and the mode
                 ' stays as it was.
                 If rsupdate.Rows.Count > 0 Then
