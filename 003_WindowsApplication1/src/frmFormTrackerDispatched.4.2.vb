@@ -76,6 +76,8 @@ Partial Public Class frmFormTrackerDispatched
             loRsDispatched1.Close()
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            If loRsDispatched1 IsNot Nothing Then loRsDispatched1.Close()
         End Try
     End Sub
 
@@ -322,8 +324,6 @@ Partial Public Class frmFormTrackerDispatched
         Dim lcStr() As String
         Dim lcCtrl As Object
 
-        loWork = New frmCommonSearch
-
         If mcUact = "" Then
             Exit Sub
         End If
@@ -335,6 +335,7 @@ Partial Public Class frmFormTrackerDispatched
                 ' reuse it.
                 pHelpon = "AllBranch"
 
+                loWork = New frmCommonSearch
                 loWork.ShowDialog(Me)
 
                 pHelpon = ""
@@ -386,6 +387,8 @@ Partial Public Class frmFormTrackerDispatched
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            If loWork IsNot Nothing Then loWork.Dispose()
         End Try
     End Sub
 
@@ -499,12 +502,12 @@ Partial Public Class frmFormTrackerDispatched
                 End If
             End If
 
-            If mcUact = "U" Then
+            If mcUact = "U" And dtRecgivDate.DateTime <= Now Then
                 For lnrow = 0 To grvwSelectedCourier.RowCount - 1
                     ' In update mode, only rows that already have a dispatch date get the new one,
                     ' written as two-digit day and month and four-digit year.
-                    If grvwSelectedCourier.GetRowCellValue(lnrow, "Dispt Dt").ToString <> "" Then
-                        grvwSelectedCourier.SetRowCellValue(lnrow, "Dispt Dt", dtRecgivDate.DateTime.ToString("dd/MM/yyyy"))
+                    If grvwSelectedCourier.GetRowCellValue(lnrow, "DisptDt").ToString <> "" Then
+                        grvwSelectedCourier.SetRowCellValue(lnrow, "DisptDt", dtRecgivDate.DateTime.ToString("dd/MM/yyyy"))
                     End If
                 Next
             End If
