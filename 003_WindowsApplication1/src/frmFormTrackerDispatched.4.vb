@@ -47,6 +47,7 @@ Partial Public Class frmFormTrackerDispatched
             STRformtyp = _Msgfilepath & "\" & ltmstring
             ' False overwrites the file. Encoding.Default is the system ANSI code page, not UTF-8.
             read1 = New StreamWriter(txtmessage, False, System.Text.Encoding.Default)
+            Try
             ' After the loop above, i is the index of the first row with a blank Courier_Number,
             ' or RowCount if there is none, so only rows before it are written. For example, with
             ' 5 rows and row 3 blank, rows 0 to 2 are written.
@@ -79,8 +80,10 @@ Partial Public Class frmFormTrackerDispatched
             ' A lone "0" line follows the data rows, even when no rows were written.
             read1.WriteLine("0")
 
+            Finally
             read1.Close()
             read1.Dispose()
+            End Try
 
         Catch ex As Exception
             CatchRoutine(ex, Me)
@@ -115,14 +118,14 @@ Partial Public Class frmFormTrackerDispatched
                 "var  uri = 'data:application/vnd.ms-excel;base64,' , " &
                 " base64 = function( s ) { return window.btoa( unescape( encodeURIComponent( s ) ) ) }, " &
                 " format = function( s, c ) { return s.replace(/{(\w+)}/g, " &
-                "  function( m, p ) { return c[p]; } ) } " &
+                "  function( m, p ) { return c[p]; } ) }; " &
                 "    var dataType='application/vnd.ms-excel';" &
                 "    table = document.getElementById('tableE');" &
                 "    var tableHTML = table.outerHTML;" &
                 "    var base64data='data:'+dataType+';base64,'+base64(tableHTML);" &
                 "    var a = document.createElement('a');" &
                 "    a.download = excelFileName+'.xls';" &
-                "    a.href = uri + base64(format(template, ctx)), " &
+                "    a.href = base64data; " &
                 "    a.click();" &
                 "        }" &
                 "</script>   "
@@ -278,7 +281,7 @@ Partial Public Class frmFormTrackerDispatched
             If intfocuseridRow = 0 Then
                 Exit Sub
             Else
-                If grvwSelectedCourier.GetRowCellValue(intfocuseridRow, "Courier_Number").ToString.Trim = "" Then Exit Sub
+                If Convert.ToString(grvwSelectedCourier.GetRowCellValue(intfocuseridRow, "Courier_Number")).Trim = "" Then Exit Sub
 
                 filltoselectdetails(grvwSelectedCourier.GetRowCellValue(intfocuseridRow, "Courier_Number"), grvwSelectedCourier.GetRowCellValue(intfocuseridRow, "Ackno"))
             End If
