@@ -409,7 +409,9 @@ Partial Public Class frmFormTrackerDispatched
             mk.Close()
 
             ' The file is uploaded before the user confirms the delete.
-            Ftptransfer(gcLocalOutPutFolder, ltmstring)
+            If Ftptransfer(gcLocalOutPutFolder, ltmstring) = False Then
+                Exit Sub
+            End If
 
             Dim str As String
             str = DevExpress.XtraEditors.XtraMessageBox.Show("Do You Want To Delete", "Form Tracker Details", MessageBoxButtons.YesNoCancel)
