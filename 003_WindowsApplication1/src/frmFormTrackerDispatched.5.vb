@@ -25,6 +25,7 @@ Partial Public Class frmFormTrackerDispatched
     Private Sub ctxtBranch_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ctxtBranch.KeyDown, dtRecgivDate.KeyDown, ctxtDocType.KeyDown, ctxtOperator.KeyDown, lecourieredit.KeyDown, cmbIOFlag.KeyDown, ctxtrefcode.KeyDown, ntxtQuantity.KeyDown
         Dim frmCommonSearchNew As New frmCommonSearch
         If formName = "" Then
+            frmCommonSearchNew.Dispose()
             Exit Sub
         End If
         Try
@@ -76,6 +77,8 @@ Partial Public Class frmFormTrackerDispatched
             End If
         Catch es As Exception
             MsgOnError(es, Me)
+        Finally
+            frmCommonSearchNew.Dispose()
         End Try
 
     End Sub
@@ -155,15 +158,15 @@ Partial Public Class frmFormTrackerDispatched
 
                     grvwcourierDetails.Focus()
                 End If
-            End If
-            If formName = "CCMFORMDISPTCHED1" Then
-                For i As Integer = 0 To grvwSelectedCourier.RowCount - 1
-                    ' Only rows that already carry a Dispatch_Date are restamped. The text has a
-                    ' two-digit day, an abbreviated month name and a four-digit year.
-                    If grvwSelectedCourier.GetRowCellValue(i, "Dispatch_Date").ToString <> "" Then
-                        grvwSelectedCourier.SetRowCellValue(i, "Dispatch_Date", dtRecgivDate.DateTime.ToString("dd-MMM-yyyy"))
-                    End If
-                Next
+                If formName = "CCMFORMDISPTCHED1" Then
+                    For i As Integer = 0 To grvwSelectedCourier.RowCount - 1
+                        ' Only rows that already carry a Dispatched_Date are restamped. The text has a
+                        ' two-digit day, an abbreviated month name and a four-digit year.
+                        If grvwSelectedCourier.GetRowCellValue(i, "Dispatched_Date").ToString <> "" Then
+                            grvwSelectedCourier.SetRowCellValue(i, "Dispatched_Date", dtRecgivDate.DateTime.ToString("dd-MMM-yyyy"))
+                        End If
+                    Next
+                End If
             End If
 
         End If
