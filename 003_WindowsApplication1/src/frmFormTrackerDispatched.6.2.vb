@@ -81,10 +81,12 @@ Partial Public Class frmFormTrackerDispatched
                 .pcBrowQuery = lcBrownQuery
                 .pcBrowseInputString = "ntransaction"
                 .ShowDialog(Me)
-                ' An empty return string means the browse dialog was closed without a choice.
-                If .pcBrowRetString = String.Empty Then Exit Sub
-                Call fillSelectedGrid(lfrmCommonBrowse.pcBrowRetString)
+                lcBrownQuery = .pcBrowRetString
             End With
+            lfrmCommonBrowse.Dispose()
+            ' An empty return string means the browse dialog was closed without a choice.
+            If lcBrownQuery = String.Empty Then Exit Sub
+            Call fillSelectedGrid(lcBrownQuery)
         Catch ex As Exception
             Call CatchOperations(ex, Me)
         End Try
@@ -324,8 +326,10 @@ Partial Public Class frmFormTrackerDispatched
                 ' reloaded underneath an entry.
                 If mcUact <> "I" And mcUact <> "U" Then
                     lnRow = grvwDate.FocusedRowHandle
+                    If e.KeyCode = Keys.Down Then lnRow = lnRow + 1
+                    If e.KeyCode = Keys.Up Then lnRow = lnRow - 1
                     ' A negative handle means no data row is focused.
-                    If lnRow < 0 Then
+                    If lnRow < 0 OrElse Not grvwDate.IsValidRowHandle(lnRow) Then
                         Exit Sub
                     End If
                     mbentiredate = False
@@ -399,8 +403,8 @@ Partial Public Class frmFormTrackerDispatched
 
 
     ''' <summary>
-    ''' F2 opens the reason list with multiple selection allowed. The returned string is written to
-    ''' Remarks on the focused details row.
+    ''' F2 opens the reason list with multiple selection allowed. A non-empty returned string is
+    ''' written to Remarks on the focused details row.
     ''' </summary>
     Private Sub Repository_KeyDown(sender As Object, e As KeyEventArgs) Handles Repository.KeyDown
         If e.KeyCode = Keys.F2 Then
@@ -415,7 +419,10 @@ Partial Public Class frmFormTrackerDispatched
                 .mbmultivalue = True
             End With
             lfrmCommonBrowse.ShowDialog()
-            grvwcourierDetails.SetRowCellValue(grvwcourierDetails.FocusedRowHandle, "Remarks", lfrmCommonBrowse.pcBrowRetString)
+            If lfrmCommonBrowse.pcBrowRetString <> String.Empty Then
+                grvwcourierDetails.SetRowCellValue(grvwcourierDetails.FocusedRowHandle, "Remarks", lfrmCommonBrowse.pcBrowRetString)
+            End If
+            lfrmCommonBrowse.Dispose()
         End If
     End Sub
 
