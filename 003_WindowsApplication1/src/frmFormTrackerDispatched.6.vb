@@ -173,7 +173,7 @@ Partial Public Class frmFormTrackerDispatched
                 c5b60fb5785cc1ec642a977f1ad3298d3 = "FT4F" + ltmstring
 
                 ' Encoding.Default writes in the machine's ANSI code page, not UTF-8.
-                Dim NwStrmWrtr As StreamWriter = New StreamWriter(c8b8711696ad5e51b046d59bff067e6eb, False, System.Text.Encoding.Default)
+                Using NwStrmWrtr As StreamWriter = New StreamWriter(c8b8711696ad5e51b046d59bff067e6eb, False, System.Text.Encoding.Default)
 
                 For j As Integer = 0 To (i - 1)
                     ' When the flag is "Y", the print count column is overwritten with the counter
@@ -209,6 +209,7 @@ Partial Public Class frmFormTrackerDispatched
                 NwStrmWrtr.WriteLine("FC1")
                 NwStrmWrtr.Close()
                 NwStrmWrtr.Dispose()
+                End Using
 
 
                 ' The writer is closed before the transfer so the whole file is on disk. The file
@@ -233,6 +234,7 @@ Partial Public Class frmFormTrackerDispatched
                     Dim errstr As String = CStr(LD_execute("ATS_FORMDISPATCH_UPDATE", querystr, gConnectionString, gDbProvider, gDbSchema(0), 1L))
                     If errstr.Substring(0, 2) <> "00" Then
                         XtraMessageBox.Show(Trim(errstr.Substring(2)), "Dispatch Status", MessageBoxButtons.OK)
+                        cd911d0d40f90f9a33a9fdad5960e9bfd = "N"
                         Exit Sub
                     End If
                     XtraMessageBox.Show(Trim(errstr.Substring(2)), "Dispatch Status", MessageBoxButtons.OK)
@@ -251,6 +253,7 @@ Partial Public Class frmFormTrackerDispatched
                     errstr = CStr(LD_execute("ATS_COURIERDETAIL_TRACK", querystr1, gConnectionString, gDbProvider, gDbSchema(0), 1L))
                     If errstr.Substring(0, 2) <> "00" Then
                         XtraMessageBox.Show(Trim(errstr.Substring(2)), "HIS FORMS", MessageBoxButtons.OK)
+                        cd911d0d40f90f9a33a9fdad5960e9bfd = "N"
                         Exit Sub
                     End If
                     querystr1.Clear()
@@ -296,8 +299,8 @@ Partial Public Class frmFormTrackerDispatched
     End Sub
 
     Private Sub BbtnBrowse_Click() Handles Me.ce83c8e5181f0f67b8a13db35ea25f22a
+        Dim _objFrmCom As New FrmCommonBrowse
         Try
-            Dim _objFrmCom As New FrmCommonBrowse
             Dim strQuery As String
             strQuery = caadd2cc20b682b2ff7c5640192ba7c97.getFormTrackerDispatched(ccCoId, 15, "", "", "", "", gLoginUser)
             With _objFrmCom
@@ -315,6 +318,8 @@ Partial Public Class frmFormTrackerDispatched
             End With
         Catch ex As Exception
             Call ExcepOpr(ex, Me)
+        Finally
+            _objFrmCom.Dispose()
         End Try
     End Sub
 
