@@ -305,7 +305,7 @@ Partial Public Class frmFormTrackerDispatched
         stbarHelp.Text = ""
     End Sub
     Private Sub courierDetailsBrowser(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Repository.KeyDown
-        ' F2 opens the shared browse window with multi-value selection enabled. The returned
+        ' F2 opens the shared browse window with multi-value selection enabled. A non-empty returned
         ' string is written into the focused row of the courier-details grid.
         If e.KeyCode = Keys.F2 Then
             Dim csort = ""
@@ -319,7 +319,10 @@ Partial Public Class frmFormTrackerDispatched
             End With
 
             Dim ctmpdlgResult = lobjBrowFrm.ShowDialog()
-            grvwcourierDetails.SetRowCellValue(grvwcourierDetails.FocusedRowHandle, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1587427), lobjBrowFrm.pcBrowRetString)
+            If lobjBrowFrm.pcBrowRetString <> String.Empty Then
+                grvwcourierDetails.SetRowCellValue(grvwcourierDetails.FocusedRowHandle, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1587427), lobjBrowFrm.pcBrowRetString)
+            End If
+            lobjBrowFrm.Dispose()
         End If
     End Sub
 #End Region
