@@ -55,6 +55,7 @@ Partial Public Class frmFormTrackerDispatched
 
                     strQuery2 = Master_other.getFormTrackerDispatched(pub_DBType, 14, grvwcourierDetails.GetRowCellValue(i, "dispatch by"), "", "", "", pub_Session)
                     imdt = ClsOracle.GetDataTable(strQuery2, pub_DBServer, pub_DBUserID, pub_DBPassword(0), req, pub_Session)
+                    If imdt Is Nothing OrElse imdt.Rows.Count = 0 Then Continue For
                     Dim name As String = imdt.Rows(0).Item("name")
                     grvwcourierDetails.SetRowCellValue(i, "remarks", name)
 
