@@ -35,7 +35,7 @@ Partial Public Class frmFormTrackerReceived
             ' This loop runs after LD_EnableDisableToolBar, so barAddnew and BarReceive stay
             ' disabled whatever that call set for them.
             For Each Itm As Object In brmainmenu.Items
-                If Itm.Name = "barAddnew" Or Itm.Name = "BarReceive" Then
+                If Itm.Name = CInt(Reports_Things_subs_names.New_Report).ToString Or Itm.Name = CInt(Reports_Things_subs_names.BarReceive).ToString Then
                     Itm.enabled = False
                 End If
             Next
@@ -80,7 +80,7 @@ Partial Public Class frmFormTrackerReceived
             Dim rowNum As Integer = grvwSelectedCourier.FocusedRowHandle
             ' Editing needs a non-blank TNumber on the focused row. Otherwise MessageMain111 is
             ' shown and the form is left as it was.
-            If grvwSelectedCourier.GetRowCellValue(rowNum, "TNumber").ToString.Trim <> "" Then
+            If Convert.ToString(grvwSelectedCourier.GetRowCellValue(rowNum, "TNumber")).Trim <> "" Then
                 ' An existing receipt opens only when dtCourierDetails has at least one row.
                 ' Otherwise MessageMainR is shown.
                 If dtCourierDetails.Rows.Count > 0 Then
@@ -113,7 +113,7 @@ Partial Public Class frmFormTrackerReceived
                     ' The same rule as for a new receipt applies: both items stay off after the
                     ' toolbar state is applied.
                     For Each Itm As Object In brmainmenu.Items
-                        If Itm.Name = "barAddnew" Or Itm.Name = "BarReceive" Then
+                        If Itm.Name = CInt(Reports_Things_subs_names.New_Report).ToString Or Itm.Name = CInt(Reports_Things_subs_names.BarReceive).ToString Then
                             Itm.enabled = False
                         End If
                     Next
@@ -164,7 +164,7 @@ Partial Public Class frmFormTrackerReceived
             ' After load, every toolbar item is enabled except BarReceive. Escape restores this
             ' same state.
             For Each Itm As Object In brmainmenu.Items
-                If Itm.Name = "BarReceive" Then
+                If Itm.Name = CInt(Reports_Things_subs_names.BarReceive).ToString Then
                     Itm.enabled = False
                 Else
                     Itm.enabled = True
@@ -196,6 +196,7 @@ Partial Public Class frmFormTrackerReceived
             checkBoxEdit.ValueGrayed = 0D
             WaitForm.Instance("GCodeToolStripMainNext2", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("GCodeToolStripMainNext2", Nothing) = False
             Dim ex1 As Exception
             ex1 = ex
             Call LD_ErrorSave(ex1, Me)
@@ -211,7 +212,7 @@ Partial Public Class frmFormTrackerReceived
                     lblBranchName.Text = ""
                     Call LD_EnableChange(Me, False)
                     For Each Itm As Object In brmainmenu.Items
-                        If Itm.Name = "BarReceive" Then
+                        If Itm.Name = CInt(Reports_Things_subs_names.BarReceive).ToString Then
                             Itm.enabled = False
                         Else
                             Itm.enabled = True
@@ -230,7 +231,7 @@ Partial Public Class frmFormTrackerReceived
                 End If
             ElseIf e.KeyCode = Keys.F1 Then
                 ' Opens help topic id "1" from the help file under the startup path.
-                Help.ShowHelp(Me, Application.StartupPath & "format_help.CHM", HelpNavigator.TopicId, "1")
+                Help.ShowHelp(Me, IO.Path.Combine(Application.StartupPath, "format_help.CHM"), HelpNavigator.TopicId, "1")
             End If
         Catch ex As Exception
             Dim ex1 As Exception
