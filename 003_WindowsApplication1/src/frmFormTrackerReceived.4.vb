@@ -95,8 +95,8 @@ Partial Public Class frmFormTrackerReceived
                     .Columns(strColCreatedDate).ColumnEdit = DtcourierDetails
                     .Columns(strColDispatchedDate).ColumnEdit = DtcourierDetails
                     .Columns(strColReceived).ColumnEdit = RepositoryItemCheckEdit2
-                    .Columns(strColReceivedDate1).ColumnEdit = RepositoryItemCheckEdit2
-                    .Columns("coldelete").ColumnEdit = DtcourierDetails
+                    .Columns(strColReceivedDate1).ColumnEdit = DtcourierDetails
+                    .Columns("coldelete").ColumnEdit = RepositoryItemCheckEdit2
                 End With
             End If
 
