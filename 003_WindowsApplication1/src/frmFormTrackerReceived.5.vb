@@ -15,10 +15,10 @@ Partial Public Class frmFormTrackerReceived
     Dim objclsModules As TORVEDOR.clsMasterother
 
     Private Sub WriteTrackerFile()
+        Dim swTracker As StreamWriter = Nothing
         Try
             Dim intRow, intCount As Integer
             Dim strLastTracker As String = 0
-            Dim swTracker As StreamWriter
 
             ' Stops at the first row with a blank TrackerNumber, so intCount ends as the number of
             ' leading filled rows, or RowCount if none is blank. Only those rows are written
@@ -52,8 +52,8 @@ Partial Public Class frmFormTrackerReceived
                 strrowData &= grvwSelectedCourier.GetRowCellValue(intRow, "TrackerNumber").ToString.Trim & "|"
                 strrowData &= grvwSelectedCourier.GetRowCellValue(intRow, "FormFrom").ToString.Trim & "|"
                 strrowData &= grvwSelectedCourier.GetRowCellValue(intRow, "FormTo").ToString.Trim & "|"
-                strrowData &= grvwSelectedCourier.GetRowCellValue(intRow, "FormCount") + "|"
-                strrowData &= grvwSelectedCourier.GetRowCellValue(intRow, "ReceivedCount") + "|"
+                strrowData &= grvwSelectedCourier.GetRowCellValue(intRow, "FormCount") & "|"
+                strrowData &= grvwSelectedCourier.GetRowCellValue(intRow, "ReceivedCount") & "|"
                 strrowData &= grvwSelectedCourier.GetRowCellValue(intRow, "Remarks").ToString.Trim & "|"
                 strrowData &= grvwSelectedCourier.GetRowCellValue(intRow, "ERp Error").ToString.Trim & "|"
                 strrowData &= grvwSelectedCourier.GetRowCellValue(intRow, "PodNumber").ToString.Trim & "|"
@@ -85,6 +85,8 @@ Partial Public Class frmFormTrackerReceived
 
         Catch ex As Exception
             CatchMessage(ex, Me)
+        Finally
+            If swTracker IsNot Nothing Then swTracker.Dispose()
         End Try
     End Sub
 
