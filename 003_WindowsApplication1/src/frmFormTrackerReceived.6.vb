@@ -45,9 +45,9 @@ Partial Public Class frmFormTrackerReceived
                 grvwcourierDetails.Focus()
             Else
                 Dim index2 As Integer = grvwSelectedCourier.FocusedRowHandle
-                ' Only BranchF is checked for blank, and BranchS is then converted with CInt as
-                ' well.
-                If grvwSelectedCourier.GetRowCellValue(index2, "BranchF").ToString().Trim() <> "" Then
+                ' Both BranchF and BranchS are checked for blank before either is converted with
+                ' CInt.
+                If grvwSelectedCourier.GetRowCellValue(index2, "BranchF").ToString().Trim() <> "" AndAlso grvwSelectedCourier.GetRowCellValue(index2, "BranchS").ToString().Trim() <> "" Then
                     GetRowDetails(CInt(grvwSelectedCourier.GetRowCellValue(index2, "BranchF")), CInt(grvwSelectedCourier.GetRowCellValue(index2, "BranchS")))
                 End If
             End If
@@ -59,7 +59,7 @@ Partial Public Class frmFormTrackerReceived
     Private Sub grvwSelectedCourier_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles grvwSelectedCourier.RowCellClick
         Try
             Dim index As Integer = grvwSelectedCourier.FocusedRowHandle
-            If grvwSelectedCourier.GetRowCellValue(index, "BranchF").ToString().Trim() <> "" Then
+            If grvwSelectedCourier.GetRowCellValue(index, "BranchF").ToString().Trim() <> "" AndAlso grvwSelectedCourier.GetRowCellValue(index, "BranchS").ToString().Trim() <> "" Then
                 GetRowDetails(CInt(grvwSelectedCourier.GetRowCellValue(index, "BranchF")), CInt(grvwSelectedCourier.GetRowCellValue(index, "BranchS")))
                 ' CStr formats the date with the current culture, not with the dd/MMM/yyyy pattern
                 ' used for grid cells.
@@ -108,7 +108,7 @@ Partial Public Class frmFormTrackerReceived
     Private Sub ctxtBranch_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtBranch.KeyDown, ntxtQuantity.KeyDown, lecourieredit.KeyDown, cmbIOFlag.KeyDown, ctxtrefcode.KeyDown, ctxtOperator.KeyDown, ctxtDocType.KeyDown, dtRecgivDate.KeyDown
         Try
             GC.Collect()
-            Dim commoncom As New frmCommonSearch
+            Using commoncom As New frmCommonSearch
             If strMode = "" Then Exit Sub
             If (e.KeyCode = Keys.F2) Then
                 ' commonSearch is set to "Branch" only while the dialog is open and is cleared
@@ -149,6 +149,7 @@ Partial Public Class frmFormTrackerReceived
                         Help.ShowHelp(Me, Application.StartupPath & helphelpFilename, HelpNavigator.TopicId, "4001")
                 End Select
             End If
+            End Using
         Catch ex As Exception
             ShowErrorMessage(ex, Me)
         End Try
@@ -216,7 +217,7 @@ Partial Public Class frmFormTrackerReceived
             dtSelect = CCMDataTable(strResponse, errType, menudatamod, programid(0), errorvalue, connectionMode)
 
         Catch ex As Exception
-            ShowErrorMessage(ex, Me)
+            Throw
         End Try
     End Sub
 
@@ -227,6 +228,8 @@ Partial Public Class frmFormTrackerReceived
                 If (dtRecgivDate.DateTime > Date.Now) Then
                     Dim result As DialogResult = XtraMessageBox.Show("Date Recd cant be Grater than Sysdate", "Condition", MessageBoxButtons.OK)
                     dtRecgivDate.Focus()
+                    e.Cancel = True
+                    Exit Sub
 
                 Else
                     ' Only Add mode loads a fresh courier list and unlocks the details grid. Edit
@@ -238,8 +241,8 @@ Partial Public Class frmFormTrackerReceived
                     End If
                 End If
 
-                ' This block sits outside the Else above, so in Edit mode it runs whether or not
-                ' the date was just rejected as being in the future.
+                ' This block sits outside the Else above, but a date rejected as being in the
+                ' future leaves the sub before it is reached.
                 If strMode = "Edit" Then
                     For Index As Integer = 0 To grvwSelectedCourier.RowCount - 1
 
