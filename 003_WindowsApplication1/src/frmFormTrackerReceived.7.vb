@@ -100,14 +100,15 @@ Partial Public Class frmFormTrackerReceived
                     ' looking up routes.
                     .Columns(localize.getCaption(4964225)).Visible = False
                 End With
-                ' This runs one route query per listed row. Rows(0) needs a result row; if the
-                ' query returns none, the exception stops the loop and later rows keep no route
-                ' name.
+                ' This runs one route query per listed row. A row whose query returns no result
+                ' row keeps no route name, and the loop goes on to the next row.
                 For i = 0 To grvwcourierDetails.RowCount - 1
                     _routeCode = clsob.getformTrackerReceived(LDComitem.MenuCode, 15, "", 0, "", "", grvwcourierDetails.GetRowCellValue(i, localize.getCaption(4964225)), "", LDComitem.Flag)
                     dtForm = CSClever.getDatasets(_routeCode, LDComitem.ConnectionStr, LDComitem.ProviderName, LDComitem.DataSources(0), SMText, LDComitem.Flag)
-                    Dim RouteName As String = dtForm.Rows(0)(localize.getCaption(4966050))
-                    grvwcourierDetails.SetRowCellValue(i, localize.getCaption(4964824), RouteName)
+                    If dtForm.Rows.Count > 0 Then
+                        Dim RouteName As String = dtForm.Rows(0)(localize.getCaption(4966050))
+                        grvwcourierDetails.SetRowCellValue(i, localize.getCaption(4964824), RouteName)
+                    End If
                 Next
             Else
                 Dim resg As DialogResult = XtraMessageBox.Show(localize.getCaption(4966063), localize.getCaption(4965855), MessageBoxButtons.OK)
