@@ -59,15 +59,15 @@ Partial Public Class frmFormTrackerReceived
                     mstrSelectedRow = LCTables.formtrackerTransaction.AttributeNames.AddFlag
                     Dim Sqlquery1 As New ArrayList
                     Sqlquery1.Add("P_LD_ADDEDIT_FORMTRACKER_RECEVEDDETAILS")
-                    Sqlquery1.Add("pcRefstring," & mstrSelectedRow)
-                    Sqlquery1.Add("pcServiceProvider," & mstrAuthorisedby)
-                    Sqlquery1.Add("pcFlag," & CF_GetUserName)
+                    Sqlquery1.Add("pcRefstring," & ctxtrefcode.Text.ToString.Trim)
+                    Sqlquery1.Add("pcServiceProvider," & mstrserviceprovider)
+                    Sqlquery1.Add("pcFlag," & mstrSelectedRow)
                     Dim t_Query1 As String
                     t_Query1 = CF_Ora_ExecuteQuery_UR("P_LD_ADDEDIT_FORMTRACKER_RECEVEDDETAILS", Sqlquery1, gcOraUserId, gcOraPassword, gcOraServers(0), 1)
 
                     ' The first two characters of the result are a status code and the rest is the
                     ' message shown. A result shorter than two characters throws.
-                    If t_Query1.Substring(0, 2) <> gp_Ora_Fail Then
+                    If t_Query1.Substring(0, 2) = gp_Ora_Fail Then
                         Dim res2 As DialogResult = XtraMessageBox.Show(Trim(t_Query1.Substring(2)), cMessageTitle, MessageBoxButtons.OK)
                         Exit Sub
                     Else
@@ -85,7 +85,7 @@ Partial Public Class frmFormTrackerReceived
                     Dim t_Query As String
                     t_Query = CF_Ora_ExecuteQuery_UR("P_LD_ADDEDIT_FORMTRACKER_RECEVEDDETAILS", Sqlquery, gcOraUserId, gcOraPassword, gcOraServers(0), 1)
 
-                    If t_Query.Substring(0, 2) <> gp_Ora_Fail Then
+                    If t_Query.Substring(0, 2) = gp_Ora_Fail Then
                         Dim res2 As DialogResult = XtraMessageBox.Show(Trim(t_Query.Substring(2)), cMessageTitle, MessageBoxButtons.OK)
                         Exit Sub
                     End If
@@ -162,8 +162,6 @@ Partial Public Class frmFormTrackerReceived
                 System.GC.SuppressFinalize(Me)
                 Me.Dispose(True)
                 Me.Close()
-                ' The shared connection is disposed only after the form is closed.
-                gcOraConnection.gcConn.Dispose()
 
             End If
         Catch ex As Exception
