@@ -213,26 +213,27 @@ Public Class frmGNSFileExport
                         If InStr(FinalFirst, "Variables", vbTextCompare) > 0 Then
                             pos = InStr(FinalFirst, "Variables", vbTextCompare)
                             times = InStr(pos + 1, FinalFirst, "Variables", vbTextCompare) - pos
-                            strfile = Trim(Mid(FinalFirst, pos + 1))
+                            strfile = Trim(Mid(FinalFirst, pos + Len("Variables")))
                             ' The text after the marker is split on '$': part 0 is the file
                             ' name and part 1 the record count. If there is no '$' part, the
-                            ' index throws and the inner Catch ends the export silently.
+                            ' index throws and the inner Catch reports it and ends the export.
                             Dim strParts() As String = strfile.Split("$"c)
                             strfile = strParts(0)
                             txtfilercount = CInt(strParts(1))
                         Else
                             XtraMessageBox.Show(FinalFirst, Me.Text)
+                            Exit Sub
                         End If
 
                         With frmParent.Cmdlg
                             .Title = "Generate Filer Entry Set File"
                             .InitialDirectory = gSourceFilePath
-                            ' The dialog is preset to the name the database returned. Only an
-                            ' empty FileName stops the export here.
+                            ' The dialog is preset to the name the database returned. Cancel or
+                            ' an empty FileName stops the export here.
                             .FileName = strfile
                             .CheckFileExists = False
                             .CheckPathExists = True
-                            .ShowDialog()
+                            If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
                         End With
                         strFilename = strfile.Replace("$$", "999")
                         If frmParent.Cmdlg.FileName = "" Then
@@ -248,10 +249,11 @@ Public Class frmGNSFileExport
                         Filename = FolderName & "\" & Filerfilename
                         If Filerfilename = "" Then Exit Sub
                         ' The database output lives at BranchCode & name. If the chosen path
-                        ' differs, ignoring case, it is copied there and the source is
-                        ' deleted.
+                        ' differs, ignoring case, it is copied there and, once the copy
+                        ' succeeds, the source is deleted.
                         If UCase(FinalFilename) <> UCase(Filename) Then
                             Dim IsCopied As Boolean = CopyFileData(CStr(FinalFilename), CStr(Filename))
+                            If Not IsCopied Then Throw New IOException("File copy failed: " & CStr(Filename))
                             Dim IsDeleted As Boolean = DeleteFileData(CStr(FinalFilename))
                         End If
                         Dim text As String = Filename
@@ -305,9 +307,10 @@ Public Class frmGNSFileExport
                         XtraMessageBox.Show(FinalFirst)
                     End If
                 Catch ex1 As Exception
-                    ' Failures in the file steps are only stored in Exceptionmessage;
-                    ' CatchException is not called for them.
+                    ' Failures in the file steps are stored in Exceptionmessage and
+                    ' reported through CatchException.
                     Exceptionmessage = ex1.Message
+                    Call CatchException(ex1, Me)
                 End Try
             End If
         Catch ex As Exception
@@ -394,14 +397,14 @@ Public Class frmGNSFileExport
     End Function
     ''' <summary>
     ''' Rules: the start date is required and not after today, the end date is required, and the
-    ''' start is not after the end. Or evaluates both sides, so empty start text still reaches
-    ''' CDate. Any exception goes to CatchException, and the function then returns False by
+    ''' start is not after the end. OrElse skips CDate when the start text is empty.
+    ''' Any exception goes to CatchException, and the function then returns False by
     ''' default.
     ''' </summary>
     Private Function validatedata() As Boolean
         Try
             Logger.WriteLog(LogCategory.Information, "")
-            If dteditStartOpening.Text.Trim.Equals(String.Empty) Or CDate(dteditStartOpening.Text) > DateValue(Now) Then
+            If dteditStartOpening.Text.Trim.Equals(String.Empty) OrElse CDate(dteditStartOpening.Text) > DateValue(Now) Then
                 Dim result As DialogResult = XtraMessageBox.Show("", "" & Me.Text, MessageBoxButtons.OK)
                 Return False
 
