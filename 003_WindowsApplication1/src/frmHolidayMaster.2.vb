@@ -149,6 +149,10 @@ Partial Class frmHolidayMaster
 
         Catch ex As Exception
             LD_ErrorSet(ex, Me)
+        Finally
+            If frmBrowse IsNot Nothing Then
+                frmBrowse.Dispose()
+            End If
         End Try
     End Sub
 
