@@ -96,11 +96,11 @@ Public Class frmHolidayMaster
     End Sub
 
     Private Sub frmHolidayMaster_frmBrowse() Handles Me.frmBrowse
+        Dim lcfrmBrowse As New FrmCommonBrowse
         Try
             Dim lsgrpBrowRetString() As String
             Dim lcSql As String
 
-            Dim lcfrmBrowse As New FrmCommonBrowse
             If nHolidayindex = 1 Then
                 lcSql = ""
                 lcSql = lcSql & " Select dholiday as ""Holiday"",cfirmnumber as ""Firm Number"",cdescription as ""Description"",decode(nsegment,0,'All Market',1,'Capital Market',2,'Commodity Market',3,'Currency Market') as ""Segment"" "
@@ -149,6 +149,8 @@ Public Class frmHolidayMaster
                 dnFillDisplay.Position = .pnNetPosition
             End With
         Catch ex As Exception : CatchOperations(ex, Me)
+        Finally
+            lcfrmBrowse.Dispose()
         End Try
     End Sub
 
@@ -834,7 +836,7 @@ Public Class frmHolidayMaster
         End Try
     End Sub
 
-    Private Sub grvwHoliday_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles grvwHoliday.KeyDown
+    Private Sub grvwHoliday_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles grvwHoliday.KeyUp
         Dim lnRow As Integer
         Try
             ' Record selection from the grid is blocked while an insert or update is open.
