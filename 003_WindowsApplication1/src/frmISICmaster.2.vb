@@ -37,7 +37,7 @@ Public Class frmISICmaster
     Private Sub frmISICmaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview is on, so Escape reaches here from any focused control; frmRefresh still asks
         ' before clearing anything.
-        If e.KeyChar = Chr(Keys.Escape) Then
+        If e.KeyChar = Chr(Keys.Escape) AndAlso mCucat <> "I" AndAlso mCucat <> "U" Then
             mCucat = "R"
             RaiseEvent frmRefresh()
         End If
@@ -493,15 +493,15 @@ Public Class frmISICmaster
 
             moLDToolBar.LD_EnableDisableToolBar(Me.brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
+            mCucat = "X"
 
             DNFillDisplay.Enabled = True
 
         ElseIf str = 7 Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' The local code becomes editable again only when the pending action was an add; this
-            ' has to read mCucat before it is set to X below.
+            ' The local code becomes editable again only when the pending action was an add; the
+            ' pending action is kept so the next save still sends it.
             ctxtisiclocalcode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
 
         ElseIf str = 2 Then
             ' Cancel discards the edits and reloads; the grid's focused row is reshown, or the
@@ -638,8 +638,9 @@ Public Class frmISICmaster
     Private Sub grConISICMaster_Click(sender As Object, e As EventArgs) Handles grConISICMaster.Click
         Dim lncurrow As Integer
 
+        If mCucat = "I" Or mCucat = "U" Then Exit Sub
         lncurrow = grVwISICMaster.GetFocusedDataSourceRowIndex
-        If lncurrow > 0 Then
+        If lncurrow >= 0 Then
             DNFillDisplay.Position = grVwISICMaster.GetFocusedDataSourceRowIndex
             DisplayRecords(moDataTable.Rows(lncurrow).Item(0).ToString())
         End If
@@ -647,6 +648,7 @@ Public Class frmISICmaster
 
     Private Sub grVwISICMaster_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwISICMaster.FocusedRowChanged
         Dim lncurrow As Integer
+        If mCucat = "I" Or mCucat = "U" Then Exit Sub
         lncurrow = grVwISICMaster.GetFocusedDataSourceRowIndex
         ' The data-source index, not the row handle, is what indexes moDataTable; it is negative
         ' when no data row is focused.
