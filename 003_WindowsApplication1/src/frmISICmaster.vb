@@ -13,9 +13,9 @@ Public Class frmISICmaster
 	Private dtgrdreco As New DataTable
 	Private objCommonFunctions As New LDcommonFunctions
 	''' <summary>
-	''' Mode flag: "A" add, "E" edit, "Z" delete, "S" search, "O" after cancel, "N" after a declined
-	''' save. Save and delete send it to the procedure as P_FLAG, and the key handlers test it for
-	''' "A" and "E".
+	''' Mode flag: "A" add, "E" edit, "Z" delete, "S" search, "O" after cancel, "N" after a save or
+	''' a cancelled save prompt. Save and delete send it to the procedure as P_FLAG, and the key
+	''' handlers test it for "A" and "E".
 	''' </summary>
 	Private pcEditAddFlag As String
 	Private Event mnuAdd_Click()
@@ -58,6 +58,7 @@ Public Class frmISICmaster
 		Try
 			If pcEditAddFlag = "A" Or pcEditAddFlag = "E" Then
 				If e.KeyCode = Keys.Escape Then
+					e.SuppressKeyPress = True
 					RaiseEvent mnuCancel_Click()
 				End If
 			Else
@@ -182,11 +183,11 @@ Public Class frmISICmaster
 		Try
 			If e.Item.Name = "mnuAddNewProfile" Then
 				RaiseEvent mnuAdd_Click()
-			ElseIf e.Item.Name = "Edit" Then
+			ElseIf e.Item.Name = "mnuEditProfile" Then
 				RaiseEvent mnuEdit_Click()
-			ElseIf e.Item.Name = "Save" Then
+			ElseIf e.Item.Name = "mnuSave" Then
 				RaiseEvent mnuSave_Click()
-			ElseIf e.Item.Name = "Cancel" Then
+			ElseIf e.Item.Name = "mnuCancel" Then
 				RaiseEvent mnuCancel_Click()
 			ElseIf e.Item.Name = "Exit" Then
 				RaiseEvent mnuExit_Click()
@@ -196,7 +197,7 @@ Public Class frmISICmaster
 				RaiseEvent mnuSearch_Click()
 			ElseIf e.Item.Name = "mnuNavigate" Then
 				RaiseEvent mnuNavigate_Click()
-			ElseIf e.Item.Name = "mnuExport" Then
+			ElseIf e.Item.Name = "mnuExportptpProfile" Then
 				RaiseEvent mnuExport_Click()
 			End If
 		Catch ex As Exception
@@ -416,12 +417,12 @@ Public Class frmISICmaster
 				LDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
 				objCommonFunctions.LD_EnableChange(Me, False)
 				DNFillDisplay.Enabled = True
+				pcEditAddFlag = "N"
 			End If
 		ElseIf iResponse = vbNo Then
 			objCommonFunctions.LD_EnableChange(Me, True)
 			' The local code box is editable again only when the record being saved was new.
 			ctxtisiclocalcode.Enabled = IIf(pcEditAddFlag = "A", True, False)
-			pcEditAddFlag = "N"
 		ElseIf iResponse = vbCancel Then
 			pcEditAddFlag = "N"
 			objCommonFunctions.LD_ClearControls(Me)
@@ -541,8 +542,9 @@ Public Class frmISICmaster
 
 	Private Sub grVwclientstatusgrid_Click(ByVal sender As Object, ByVal e As EventArgs) Handles grConISICMaster.Click
 		Dim rowhandle As Integer
+		If pcEditAddFlag = "A" Or pcEditAddFlag = "E" Then Exit Sub
 		rowhandle = grVwISICMaster.GetFocusedDataSourceRowIndex
-		If rowhandle > 0 Then
+		If rowhandle >= 0 Then
 			DNFillDisplay.Position = grVwISICMaster.GetFocusedDataSourceRowIndex
 			getIssuerIsicMaster(dtgrdreco.Rows(rowhandle)(0).ToString)
 		End If
@@ -550,6 +552,7 @@ Public Class frmISICmaster
 
 	Private Sub grVwclientstatusgrid_FocusedRowChanged(ByVal sender As Object, ByVal e As FocusedRowChangedEventArgs) Handles grVwISICMaster.FocusedRowChanged
 		Dim rowhandle As Integer
+		If pcEditAddFlag = "A" Or pcEditAddFlag = "E" Then Exit Sub
 		rowhandle = grVwISICMaster.GetFocusedDataSourceRowIndex
 		' A negative index means no data row is focused, for example on an empty grid.
 		If Not rowhandle < 0 Then
