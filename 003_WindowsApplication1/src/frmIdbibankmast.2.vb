@@ -38,9 +38,9 @@ Public Class frmIdbibankmast
     End Sub
     Private Sub frmIdbibankmast_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = Chr(Keys.Escape) Then
-            ' mCucat becomes R before the refresh prompt, so it stays R even if the prompt is
-            ' declined.
-            mCucat = "R"
+            ' mCucat becomes R before the refresh prompt only outside insert and edit mode, so a
+            ' declined prompt keeps the pending mode.
+            If mCucat <> "I" And mCucat <> "U" Then mCucat = "R"
 
             RaiseEvent frmRefresh()
         End If
@@ -378,6 +378,9 @@ Public Class frmIdbibankmast
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
+                FillGrid()
+            Else
+                grConNORBENOBankMaster.DataSource = Nothing
             End If
 
         End If
@@ -444,14 +447,14 @@ Public Class frmIdbibankmast
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = "X"
 
         ElseIf lcresultset = vbNo Then
             moLdcommFunc.LD_EnableChange(Me, True)
 
-            ' This reads mCucat before the next line overwrites it, so the code field is editable
-            ' again only when the pending save was an insert.
+            ' The code field is editable again only when the pending save is an insert; the
+            ' pending mode is kept so the next save still sends it.
             ctxtBankCode.Enabled = IIf(Me.mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf lcresultset = vbCancel Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
@@ -685,6 +688,7 @@ Public Class frmIdbibankmast
     ''' row, so nothing is loaded.
     ''' </summary>
     Private Sub grVwNORBENOBankMaster_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwNORBENOBankMaster.FocusedRowChanged
+        If mCucat = "I" Or mCucat = "U" Then Exit Sub
         Dim lnRowHandle As Integer
         lnRowHandle = grVwNORBENOBankMaster.GetFocusedDataSourceRowIndex()
         If lnRowHandle < 0 Then Exit Sub
