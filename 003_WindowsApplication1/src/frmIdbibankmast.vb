@@ -48,8 +48,11 @@ Public Class frmIdbibankmast
         ' Chr(27) is Esc. The form sees this key before the focused editor because KeyPreview is
         ' on.
         If e.KeyChar = Chr(27) Then
-            cCurrentAction = "Cancel"
-            RaiseEvent evntCancel()
+            For Each cItem In Me.brMainMenu.Items
+                If cItem.Name = "mnuCancel" AndAlso cItem.Enabled Then
+                    RaiseEvent evntCancel()
+                End If
+            Next
         End If
     End Sub
     Private Sub frmIdbibankmast_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -338,6 +341,9 @@ Public Class frmIdbibankmast
             If DataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 Filldisplay(DataTable.Rows(0).Item(0).ToString)
+                FillData()
+            Else
+                grConNORBENOBankMaster.DataSource = Nothing
             End If
         End If
 
@@ -392,18 +398,17 @@ Public Class frmIdbibankmast
                         tb.LD_EnableDisableToolBar(brMainMenu, "mnuSave")
                         cFunction.LD_EnableChange(Me, False)
                         DNFillDisplay.Enabled = True
+                        cCurrentAction = "Save"
                     End If
                 End If
             End If
 
         ElseIf nResponse = DialogResult.No Then
             cFunction.LD_EnableChange(Me, True)
-            ' This reads cCurrentAction before the next line overwrites it, so the code field is
-            ' re-enabled only when the record being entered is new.
+            ' This reads cCurrentAction, so the code field is re-enabled only when the record
+            ' being entered is new.
             Me.ctxtBankCode.Enabled = IIf(cCurrentAction = "Add", True, False)
-            ' From here on the form is no longer in Add or Edit, so the Leave checks and the grid
-            ' click guard stop treating it as an entry in progress.
-            cCurrentAction = "Save"
+            ' The form stays in Add or Edit, so the next Save sends the same action.
 
         ElseIf nResponse = DialogResult.Cancel Then
             cCurrentAction = "Save"
@@ -604,6 +609,9 @@ Public Class frmIdbibankmast
         End If
     End Sub
     Private Sub grVwNORBENOBankMaster_FocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwNORBENOBankMaster.FocusedRowChanged
+        If cCurrentAction = "Add" Or cCurrentAction = "Edit" Then
+            Exit Sub
+        End If
         Dim pnnewrow As Integer = Me.grVwNORBENOBankMaster.GetFocusedDataSourceRowIndex
         If pnnewrow >= 0 Then
             DNFillDisplay.Position = pnnewrow
