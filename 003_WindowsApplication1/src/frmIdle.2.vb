@@ -27,7 +27,7 @@ Public Class frmIdle
         Try
             ' A match sets mbFormClose before Close, because FormClosing cancels any close while
             ' it is False.
-            If ctxtPassword.Text = gcUserPass Then
+            If StrComp(ctxtPassword.Text, gcUserPass, CompareMethod.Binary) = 0 Then
                 mbFormClose = True
                 Me.Close()
             Else
