@@ -267,14 +267,14 @@ Partial Public Class frmCommodityDetMod
                 x.Add("")
                 x.Add("" & pcDocumentCode)
 
-                ' Only the first address in gstrMailTo receives the notification.
-                gTextBody = CommonEmail.SendMessage("LD_TRANSMIT", x, gstrSMTPMailAdd, gstrSMTPServer, gstrMailTo(0), 1L)
-                ' With no code on screen, the screen is cleared before the mail result is checked.
+                ' With no code on screen, the screen is cleared and no mail is sent.
                 If ctxtLdCode.Text = "" Then
                     XtraMessageBox.Show("", "" & Me.Text, MessageBoxButtons.OK)
                     ClearScreen()
                     Exit Sub
                 End If
+                ' Only the first address in gstrMailTo receives the notification.
+                gTextBody = CommonEmail.SendMessage("LD_TRANSMIT", x, gstrSMTPMailAdd, gstrSMTPServer, gstrMailTo(0), 1L)
                 x.Clear()
                 ' The reply must be at least two characters long. The first two are a status
                 ' prefix and the rest is shown. On a non-matching prefix the screen is kept, and
