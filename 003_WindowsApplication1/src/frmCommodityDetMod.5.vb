@@ -152,17 +152,15 @@ Partial Public Class frmCommodityDetMod
             ar.Add(Chr(1) + "commDet" & Chr(2) & details)
             ar.Add(Chr(1) + "ENTRY_DATE" & Chr(2) & wldCcmStatus)
 
-            allData = getTransaction("ADDITIONAL_INFO_Update_Wld", ar, gConnString, gDbUser, gDbServers(0), 1)
-
-            ' The transaction has already been sent at this point. A blank LD code shows a message
-            ' and reloads, and the server reply is not shown.
+            ' A blank LD code shows a message and reloads before the transaction is sent.
             If ctxtLdCode.Text = "" Then
                 XtraMessageBox.Show("Please add LD CODE.", "CCM - " & Me.Text, MessageBoxButtons.OK)
                 Call reloadBL()
                 Exit Sub
-            Else
-                ar.Clear()
             End If
+
+            allData = getTransaction("ADDITIONAL_INFO_Update_Wld", ar, gConnString, gDbUser, gDbServers(0), 1)
+            ar.Clear()
 
             ' The reply starts with a two-character status, and the text after it is shown to the
             ' user. Any status other than "OK" reloads the form.
