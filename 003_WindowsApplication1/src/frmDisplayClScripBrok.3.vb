@@ -134,6 +134,7 @@ Partial Public Class frmDisplayClScripBrok
         ' The search result is split on "||". Part 0 is passed as the key for FindIndex, part 1 is
         ' the entity number and part 3 is the code type.
         Dim facList() As String = Split(frmCSearchfrmCSearch.pcSearchRetString, "||")
+        frmCSearchfrmCSearch.Dispose()
         If facList.Count > 1 Then
             FindIndex(String.Format("<ClScripBrok.cod_entity_num>='{0}' and <ClScripBrok.code_type>='{1}'", facList(1), facList(3)), facList(0), True, False)
         End If
@@ -151,7 +152,10 @@ Partial Public Class frmDisplayClScripBrok
             .mbmultivalue = True
             .ShowDialog(Me)
             ' A Nothing result means the browse window was closed without a choice.
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then
+                .Dispose()
+                Exit Sub
+            End If
         End With
         Dim browList() As String = Split(frmBrow.pcBrowRetString, "||")
         If browList.Count > 0 Then
@@ -160,6 +164,7 @@ Partial Public Class frmDisplayClScripBrok
             Dim pcAccessCriterea As Object = "<ClScripBrok.cod_entity_num>='" & browList(1) & "' and <ClScripBrok.code_type>='" & frmBrow.grvwBrowse.GetRowCellValue(frmBrow.grvwBrowse.FocusedRowHandle, frmBrow.grvwBrowse.Columns("Code Type")) & "'"
             FindIndex(pcAccessCriterea, browList(0), True, False)
         End If
+        frmBrow.Dispose()
     End Sub
 #End Region
 
