@@ -162,8 +162,8 @@ Partial Public Class frmECSMandateMaster
     End Sub
     '   Function to display the Common Search Form screen for this screen
     Private Sub brQuery_ItemClick() Handles Me.QueryClick
+        Dim SearchHelper As New frmCommonSearch
         Try
-            Dim SearchHelper As New frmCommonSearch
             Dim strgetdetails As String = ""
 
             strgetdetails = getECSMandate(cqGorganisation, 9, "", "", pcDecryptSqls)
@@ -201,6 +201,8 @@ Partial Public Class frmECSMandateMaster
             End If
         Catch ex As Exception
             ResolveAppException(ex, Me)
+        Finally
+            SearchHelper.Dispose()
         End Try
     End Sub
     '   When Esc btn is Pressed, quit the screen
