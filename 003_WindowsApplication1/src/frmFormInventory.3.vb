@@ -146,10 +146,10 @@ Partial Public Class frmFormInventory
             ' answer is, as long as the upload succeeds.
             If Not CommonVariable.UploadFile(ExportFilePath, "\" & _fileName) Then Exit Sub
             arrParam = New ArrayList
-            WaitForm.Instance("<saving>", Me) = True
             ' strResult holds the message box answer as a string, so these tests match the
             ' DialogResult numbers: 6 is Yes, 7 is No and 2 is Cancel.
             If strResult = 6 Then
+                WaitForm.Instance("<saving>", Me) = True
                 With arrParam
                     .Add("<parameter 1>")
                     .Add("<parameter 2>" & docname)
