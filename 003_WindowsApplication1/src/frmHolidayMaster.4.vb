@@ -335,7 +335,7 @@ Partial Public Class frmHolidayMaster
     End Sub
 
 
-    Private Sub frmHolidaymasters_KeyDown(sender As Object, e As KeyEventArgs) Handles grvwHoliday.KeyDown
+    Private Sub frmHolidaymasters_KeyDown(sender As Object, e As KeyEventArgs) Handles grvwHoliday.KeyUp
 
         Try
 
