@@ -15,8 +15,7 @@ Public Class frmIdle
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
         Try
-            ' Option Compare Text makes this password match ignore case.
-            If ctxtPassword.Text = gTrayPass Then
+            If StrComp(ctxtPassword.Text, gTrayPass, CompareMethod.Binary) = 0 Then
 
                 ' This must be set before Close, or FormClosing cancels the close.
                 Passed = True
