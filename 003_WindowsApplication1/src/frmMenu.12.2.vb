@@ -86,8 +86,8 @@ Partial Public Class frmMenu
             recipients = outlookObj.GetNamespace("MAPI")
             obody = recipients.GetDefaultFolder(4)
             mcTargetFile = mErrorFile
-            If Dir(mcTargetFile, vbDirectory) = "" Then
-                MkDir(mcTargetFile)
+            If Dir(Path.GetDirectoryName(mcTargetFile), vbDirectory) = "" Then
+                MkDir(Path.GetDirectoryName(mcTargetFile))
             End If
 
             xlpath = pcerrorrecepient
@@ -109,13 +109,13 @@ Partial Public Class frmMenu
                     Dim lenstr As Int32
                     lenstr = Len(xlpath)
 
-                    ' Splits pcerrorrecepient on commas, or on semicolons when no comma is left.
+                    ' Splits pcerrorrecepient on commas or semicolons, whichever comes first.
                     ' Worked example: "a@x,b@y" gives "a@x" from positions 1 to 3, then i jumps to
                     ' the comma at 4 and Next moves it to 5, where "b@y" is the rest and the loop
                     ' exits. With a trailing separator, as in "a@x,", i passes the length and no
                     ' empty recipient is added.
                     For i = 1 To lenstr
-                        If InStr(i, xlpath, ",", CompareMethod.Text) > 0 Then
+                        If InStr(i, xlpath, ",", CompareMethod.Text) > 0 And (InStr(i, xlpath, ";", CompareMethod.Text) = 0 Or InStr(i, xlpath, ",", CompareMethod.Text) < InStr(i, xlpath, ";", CompareMethod.Text)) Then
                             xlstring = Mid(xlpath, i, InStr(i, xlpath, ",", CompareMethod.Text) - i)
                             recNum = objMail.Recipients.Add(xlstring)
                             ' Moves i onto the separator so that Next starts the next name just
