@@ -323,7 +323,7 @@ Public Class frmREKYC
                         GrVwMain.Columns(tcDataField).DisplayFormat.FormatType = FormatType.Numeric
                         GrVwMain.Columns(tcDataField).DisplayFormat.FormatString = "n0"
                     Case "d"
-                        GrVwMain.Columns(tcDataField).UnboundType = UnboundColumnType.Boolean
+                        GrVwMain.Columns(tcDataField).UnboundType = UnboundColumnType.DateTime
                     Case "c"
                         GrVwMain.Columns(tcDataField).UnboundType = UnboundColumnType.String
                 End Select
