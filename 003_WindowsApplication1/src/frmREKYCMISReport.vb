@@ -297,6 +297,7 @@ Public Class frmREKYCMISReport
         grdfrm.Location = New Point(Me.Location.X + 50, Me.Location.Y + 100)
         grdfrm.ExpressionGridView = Me.GrVwMain
         Dim dr = grdfrm.ShowDialog(Me)
+        grdfrm.Dispose()
 
     End Sub
 #End Region
@@ -307,6 +308,7 @@ Public Class frmREKYCMISReport
         frmGridOpt.Location = New Point(Me.Location.X + 50, Me.Location.Y + 100)
         frmGridOpt.grvOption = Me.GrVwMain
         frmGridOpt.ShowDialog(Me)
+        frmGridOpt.Dispose()
     End Sub
 #End Region
 
@@ -470,7 +472,7 @@ Public Class frmREKYCMISReport
                     GrVwMain.Columns(pcColumnName).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
                     GrVwMain.Columns(pcColumnName).DisplayFormat.FormatString = "n2"
                 Case "DataTime"
-                    GrVwMain.Columns(pcColumnName).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
+                    GrVwMain.Columns(pcColumnName).UnboundType = DevExpress.Data.UnboundColumnType.DateTime
                 Case "String"
                     GrVwMain.Columns(pcColumnName).UnboundType = DevExpress.Data.UnboundColumnType.String
 
