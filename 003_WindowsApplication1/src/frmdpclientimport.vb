@@ -26,6 +26,7 @@ Public Class frmDPClientImport
     ''' </summary>
     Dim rcicheck As New RepositoryItemCheckEdit
     Dim commFun As New LDcommonFunctions
+    Private Shared ReadOnly moGridFont As New Font("Tahoma", 7.8!)
 
     'Bug Id : 73208 CCM - Cannot select individual Clients on Holding Setup import and Transaction import screens
     ' Addeed new column for checking and unchecking the client information
@@ -67,9 +68,9 @@ Public Class frmDPClientImport
                     CCMService.Common.Logger.WriteLog(LogCategory.DebugInfo, "btnrefresh_Click() encrypted" & vbNewLine & Message)
                 End If
                 moDataTable = ExecuteDataSet(Message, _orcldatabase_id, _BuildVersion, _UserInfo(0), strErrCode, enccon)
-                ' With zero rows the grid stays bound to whatever it showed before.
+                ' The grid is rebound on every refresh, even when the query returns no rows.
+                grvConClientImport.DataSource = moDataTable.DefaultView
                 If moDataTable.Rows.Count > 0 Then
-                    grvConClientImport.DataSource = moDataTable.DefaultView
 
                     ' The check editor is attached only after binding, because the column editor
                     ' is set on the view's "Option" column.
@@ -102,8 +103,8 @@ Public Class frmDPClientImport
                     CCMService.Common.Logger.WriteLog(LogCategory.DebugInfo, "btnrefresh_Click() encrypted" & vbNewLine & Message)
                 End If
                 moDataTable = ExecuteDataSet(Message, _orcldatabase_id, _BuildVersion, _UserInfo(0), strErrCode, enccon)
+                grvConClientImport.DataSource = moDataTable.DefaultView
                 If moDataTable.Rows.Count > 0 Then
-                    grvConClientImport.DataSource = moDataTable.DefaultView
 
                     grvwClientImport.Columns.Item("Option").ColumnEdit = rcicheck
 
@@ -129,10 +130,10 @@ Public Class frmDPClientImport
 
 
                 Me.Close()
+                ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.[Exit], My.Forms.frmMain.mnudpclientimport)
             End If
 
 
-            ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.[Exit], My.Forms.frmMain.mnudpclientimport)
 
         Catch ex As Exception
 
@@ -274,6 +275,8 @@ Public Class frmDPClientImport
             LogException(ex, Me)
 
 
+        Finally
+            WaitForm.Instance("SHOW", Nothing) = False
         End Try
 
 
@@ -281,8 +284,8 @@ Public Class frmDPClientImport
 
     Private Sub btnexcel_Click(sender As Object, e As EventArgs) Handles btnexcel.Click
         Try
-            Dim iFocusedRow As Integer = grvwClientImport.FocusedRowHandle
-            If grvwClientImport.GetRowCellValue(iFocusedRow, "Option") = 0 Then
+            Dim lSourceView As DataView = TryCast(grvwClientImport.DataSource, DataView)
+            If lSourceView Is Nothing OrElse lSourceView.Table.Select("Option = " & 1).Length = 0 Then
                 Dim dr As DialogResult = XtraMessageBox.Show("No data available to export.", "Client Set up Holdings Import" & Me.Text, MessageBoxButtons.OK)
                 Exit Sub
             End If
@@ -319,7 +322,7 @@ Public Class frmDPClientImport
     Private Sub grvwClientImport_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles grvwClientImport.GotFocus
         ' DefaultFont is shared, so this changes the default font for DevExpress appearances
         ' across the application, not only this grid.
-        DevExpress.Utils.AppearanceObject.DefaultFont = New Font("Tahoma", 7.8!)
+        DevExpress.Utils.AppearanceObject.DefaultFont = moGridFont
     End Sub
 
 
