@@ -581,21 +581,27 @@ Public Class AdminUtilitiesTests
             Assert.Contains("H21 failure", listed().Table.Rows.Cast(Of DataRow).Select(Function(r) r("Description").ToString()))
             Assert.Equal("support@ccm.example.com", CType(Member(screen, "ctxtRecepient"), Control).Text)
             ' The send runs on a thread that hands it to the window: the test waits for its answer, at most a minute.
-            Dim shown = AnsweringYes(Sub()
-                                         CType(Member(screen, "cmdemail"), DevExpress.XtraEditors.SimpleButton).PerformClick()
-                                         Dim until = Now.AddMinutes(1)
-                                         Do While screen.mThreadEmail IsNot Nothing AndAlso Now < until
-                                             Application.DoEvents()
-                                             Threading.Thread.Sleep(50)
-                                         Loop
-                                     End Sub)
-            Assert.Equal({"Confirm To Send Email", "Emails Sent Successfully "}, shown)
+            Dim send = Sub()
+                           CType(Member(screen, "cmdemail"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                           Dim until = Now.AddMinutes(1)
+                           Do While screen.mThreadEmail IsNot Nothing AndAlso Now < until
+                               Application.DoEvents()
+                               Threading.Thread.Sleep(50)
+                           Loop
+                       End Sub
+            Assert.Equal({"Confirm To Send Email", "Emails Sent Successfully "}, AnsweringYes(send))
             Dim mail = File.ReadAllText(Directory.GetFiles(outbox, "*.eml").Single())
             Assert.Contains("support@ccm.example.com", mail)
             Assert.Contains("ZENSATRO - Error Report", mail)
             ' Sent errors are listed no more.
             LoginTests.Answering(Sub() CType(Member(screen, "CmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick())
             Assert.True(listed() Is Nothing OrElse Not listed().Table.Rows.Cast(Of DataRow).Any(Function(r) r("Description").ToString() = "H21 failure"))
+            ' A recipient typed in the box is the one the next mail goes to.
+            execute("INSERT INTO tblccmerrors (dtrandate, coption, cerrormessage, cloginuser, cisemailed) VALUES (now(), 'H21 error log', 'H21 again', 'CCMADMIN', 'N')")
+            LoginTests.Answering(Sub() CType(Member(screen, "CmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick())
+            CType(Member(screen, "ctxtRecepient"), Control).Text = "ops@ccm.example.com"
+            Assert.Equal({"Confirm To Send Email", "Emails Sent Successfully "}, AnsweringYes(send))
+            Assert.Contains("ops@ccm.example.com", Directory.GetFiles(outbox, "*.eml").Select(Function(f) File.ReadAllText(f)).Single(Function(m) m <> mail))
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
@@ -963,6 +969,29 @@ Public Class AdminUtilitiesTests
             For Each written In Directory.GetFiles(folder)
                 File.Delete(written)
             Next
+        End Try
+    End Sub
+
+    ''' <summary>Dishonor Entry's Save with its file dialog cancelled leaves the cheque to be exported again.</summary>
+    <Fact>
+    Public Sub DishonorEntryWithItsFileDialogCancelledLeavesTheChequeUnmarked()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            ReportsTests.Execute("UPDATE tblutispecificbank SET creversalbrokflag = 'N' WHERE cchequenumber = '123456'")
+            Dim screen = Open(Of WindowsApplication1.frmDishonorEntry)(menu, "mnuDishonorExport")
+            CType(Member(screen, "lefirm"), DevExpress.XtraEditors.LookUpEdit).EditValue = "1"
+            CType(Member(screen, "leOption"), DevExpress.XtraEditors.LookUpEdit).EditValue = "Cheque Refundable"
+            Dim refresh = CType(Member(screen, "cmdRefresh"), DevExpress.XtraEditors.SimpleButton)
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Assert.DoesNotContain("Cheque Status Updated Successfully", AnsweringYes(Sub() CType(Member(screen, "cmdSave"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            Assert.Empty(AnsweringYes(Sub() refresh.PerformClick()))
+            Dim rows = CType(CType(Member(screen, "GrconData"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows
+            Assert.Equal({"C0001"}, rows.Cast(Of DataRow).Select(Function(r) CStr(r("CLIENT_CODE"))))
+        Finally
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
         End Try
     End Sub
 

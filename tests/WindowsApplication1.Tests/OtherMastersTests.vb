@@ -301,6 +301,10 @@ Public Class OtherMastersTests
     <Theory>
     <InlineData("mnuAccCategoryMaster", "frmAccCategoryMaster", "ctxtCategoryCode", "ctxtCategoryDesc", "select ccategorydesc from tblclacccategory where ccategorycode = 'MID'")>
     <InlineData("mnuBillCategoryMaster", "frmBillCategoryMaster", "ctxtBillCatCode", "ctxtBillCatDesc", "select cbillcategory from tblclbillcategory where cbillcode = 'MID'")>
+    <InlineData("mnuISICmaster", "frmISICmaster", "ctxtisiclocalcode", "ctxtisiclocalDesc", "select clocalisicdesc from tblccmclisicmast where clocalisiccode = 'MID'")>
+    <InlineData("mnuidbisourcebank", "frmIdbibankmast", "ctxtBankCode", "ctxtBankName", "select cbankname from tblidbibank where cbankcode = 'MID'")>
+    <InlineData("mnuEmployee", "frmEmployee", "ctxtEmployeecode", "ctxtEmployeename", "select cempname from tblempmaster where cempcode = 'MID'")>
+    <InlineData("mnuCouriermast", "frmCourierMaster", "ctxtCourierCode", "ctxtCourierName", "select initcap(ccouriername) from tblcourier where ccouriercode = 'MID'")>
     Public Sub SaveAnsweredNoThenYesAddsTheRecord(item As String, screenName As String, codeBox As String, descBox As String, stored As String)
         Dim opened = Me.Opened(item, screenName)
         Try
