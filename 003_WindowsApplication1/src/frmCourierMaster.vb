@@ -396,10 +396,9 @@ Public Class frmCourierMaster
                 End If
             ElseIf pcAnswer = DialogResult.No Then
                 WaitForm.Instance("Please Wait...", Nothing) = False
-                pcTypeUsage = "Edit"
                 LDFuncCom.LD_EnableChange(Me, True)
-                ' In Edit mode reached this way, the key field cannot be changed.
-                ctxtCourierCode.Enabled = False
+                ' The pending Add or Edit is kept; only an Add may change the key field.
+                ctxtCourierCode.Enabled = (pcTypeUsage = "Add")
 
             ElseIf pcAnswer = DialogResult.Cancel Then
                 WaitForm.Instance("Please Wait...", Nothing) = False
