@@ -131,30 +131,21 @@ Partial Public Class frmCommonBranchmaster
 
         Try
             ' Adding is allowed whether or not any branch record is loaded yet.
-            If (Fillcommonbrmasterds.Rows.Count >= 0) Then
+            frmcmn.LD_ClearControls(Me)
+            BtnMode = "Add"
+            frmcmn.LD_EnableChange(Me, True)
+            objToolbar.LD_EnableDisableToolBar(brMainMenu, BarType.Add)
 
-                frmcmn.LD_ClearControls(Me)
-                BtnMode = "Add"
-                frmcmn.LD_EnableChange(Me, True)
-                objToolbar.LD_EnableDisableToolBar(brMainMenu, BarType.Add)
+            Dim objbar1 As Object
+            For Each objbar1 In brMainMenu.Items
+                If objbar1.Name = "EditAll" Or objbar1.Name = "Delete" Then
+                    objbar1.Enabled = False
+                End If
+            Next
 
-                Dim objbar1 As Object
-                For Each objbar1 In brMainMenu.Items
-                    If objbar1.Name = "EditAll" Or objbar1.Name = "Delete" Then
-                        objbar1.Enabled = False
-                    End If
-                Next
-
-                ' The branch code is not typed during Add, so focus starts at the firm lookup.
-                ctxtBranchCode.Enabled = False
-                leLDFirmName.Focus()
-            Else
-
-                Dim dialog As DialogResult
-                dialog = XtraMessageBox.Show("Record Id does not exist!", LD_MsgHeading & Text, MessageBoxButtons.OK)
-
-                Exit Sub
-            End If
+            ' The branch code is not typed during Add, so focus starts at the firm lookup.
+            ctxtBranchCode.Enabled = False
+            leLDFirmName.Focus()
 
         Catch ex As Exception
             HandleException(ex, Me)
