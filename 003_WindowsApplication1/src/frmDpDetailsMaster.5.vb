@@ -77,6 +77,7 @@ Partial Public Class frmDpDetailsMaster
 
         Try
 
+            ' Commit the value in the active cell editor to its row before the grid is read.
             grVwdpdetails.CloseEditor()
 
             With grVwdpdetails
@@ -105,9 +106,6 @@ Partial Public Class frmDpDetailsMaster
                     Exit Sub
                 End If
             Next
-
-            ' Commit the value in the active cell editor to its row before the grid is read again.
-            grVwdpdetails.CloseEditor()
 
             CheckBoxesAreChecked()
 
