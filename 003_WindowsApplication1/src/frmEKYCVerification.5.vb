@@ -152,7 +152,8 @@ Partial Public Class frmEKYCVerification
                     End If
                 Next
             End If
-            If dtDocs.Select("DOC_TYPE = 1").Count > 0 Then dtProfile = dtDocs.Select("DOC_TYPE = 1").CopyToDataTable
+            Dim profileRows() As DataRow = dtDocs.Select("DOC_TYPE = 1")
+            If profileRows.Length > 0 Then dtProfile = profileRows.CopyToDataTable
             If dtProfile.Rows.Count > 0 Then
                 If Not IsDBNull(dtProfile.Rows(0)("DOC_DATA")) Then
                     imgData = CType(dtProfile.Rows(0)("DOC_DATA"), Byte())
