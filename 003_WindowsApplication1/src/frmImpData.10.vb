@@ -42,7 +42,7 @@ Partial Public Class frmImpData
         Upd = True
         Try
 
-            If strImpType = "2" And strImpType = "5" Then
+            If strImpType = "2" Or strImpType = "5" Then
                 If UCase(Mid(Dir(myFilename, FileAttribute.Normal), Len(myFilename) - 2, 3)) = "KJ2" Then
                     strsql = "Upload ไม่ได้เนื่องจากชื่อไฟล์ไม่ถูกต้อง KJ2กรุณาอัพเดทโปรแกรมเพื่อใช้งาน"
                     Upd = False
@@ -58,6 +58,7 @@ Partial Public Class frmImpData
                 If Me.InvokeRequired Then
                     Me.Invoke(New MethodInvoker(AddressOf ResetCursor))
                 End If
+                Exit Function
             End If
             ' FileInfo.Length throws if filearr does not exist. The Catch below reports that.
             Dim file_info As FileInfo = New FileInfo(filearr)
@@ -84,8 +85,10 @@ Partial Public Class frmImpData
                     lblLoading.Visible = False
 
                     Dim r2 = picedit.Invoke(New ShowPicLoadingCallback(AddressOf showpicloading))
+                    oReader.Close()
                     Exit Function
                 End If
+                oReader.Close()
 
                 destFile = ssURL & "\" & System.IO.Path.GetFileName(filex)
                 myFilename = System.IO.Path.GetFileName(filex)
@@ -111,8 +114,10 @@ Partial Public Class frmImpData
                     lblLoading.Visible = False
 
                     Dim r2 = picedit.Invoke(New ShowPicLoadingCallback(AddressOf showpicloading2))
+                    oReader.Close()
                     Exit Function
                 End If
+                oReader.Close()
 
                 destFile = ssURL & "\" & System.IO.Path.GetFileName(filex)
                 myFilename = System.IO.Path.GetFileName(filex)
@@ -124,20 +129,21 @@ Partial Public Class frmImpData
                 If UCase(filearr) <> UCase(destFile) Then FileCopy(filearr, destFile)
                 If strImpType = "1" And cbokraoption.Text.Trim = "01" Then
                     Dim ActionFilename As String = ""
-                    tmpnm = Format(Now, "yyyymmddhhmmss") & ".txt"
+                    tmpnm = Format(Now, "yyyyMMddHHmmss") & ".txt"
                     dfilename = "Down" & tmpnm
                     ActionFilename = "\Down" & tmpnm
 
 
-                    If System.IO.File.Exists(ActionFilename) Then Kill(ActionFilename)
+                    If System.IO.File.Exists(ssURL & ActionFilename) Then Kill(ssURL & ActionFilename)
                     Dim objwrite As IO.StreamWriter = New IO.StreamWriter(ssURL & ActionFilename, False, System.Text.Encoding.Default)
                     Dim xmlDoc As New System.Xml.XmlDataDocument()
                     Dim xmlnode As System.Xml.XmlNodeList
-                    Dim xmlreader As System.IO.FileStream
+                    Dim xmlreader As System.IO.FileStream = Nothing
                     Dim nt As NameTable
                     Dim nsmgr As XmlNamespaceManager
                     Dim TextLine As String
                     Dim i, n As Integer
+                    Try
 
                     xmlreader = New System.IO.FileStream(destFile, IO.FileMode.Open, IO.FileAccess.Read)
                     Dim readr As System.Xml.XmlReader
@@ -153,6 +159,7 @@ Partial Public Class frmImpData
                     readr = System.Xml.XmlReader.Create(xmlreader, xmlsetting, context)
 
                     xmlDoc.Load(readr)
+                    readr.Close()
                     xmlnode = xmlDoc.GetElementsByTagName("Rowxc")
                     ' With no Rowxc elements, n is -1 and the loop writes no rows.
                     n = xmlnode.Count - 1
@@ -179,7 +186,10 @@ Partial Public Class frmImpData
                         objwrite.WriteLine(TextLine)
                     Next
                     objwrite.WriteLine("</Table>")
+                    Finally
                     objwrite.Close()
+                    If xmlreader IsNot Nothing Then xmlreader.Close()
+                    End Try
                     ' If the converted file cannot be copied to the server, no load command is
                     ' built.
                     If CopytoServer(ssURL, ActionFilename) Then
@@ -212,6 +222,7 @@ Partial Public Class frmImpData
                     strsql = DBCenter.MakeSrinsertebcdic("APPLY_DATE,ID_Card1", listTemp_aADD, tmpC, Odb, arrConnection(0), 1)
                 Else
                     Dim IsFileExist As Boolean = CopytoServer(ssURL, myFilename)
+                    If Not IsFileExist Then Exit Function
                     With listTemp_aADD
                         .Add("Insert ")
                         If strImpType = "5" Then
