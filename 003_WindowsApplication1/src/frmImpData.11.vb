@@ -261,7 +261,7 @@ Partial Public Class frmImpData
                 ' The clicked item is then disabled as well, so the import cannot be started
                 ' twice.
                 For Each item In BarManagerImpdata.Items
-                    If Not item.ImageIndex = "" Then
+                    If Not item.ImageIndex.ToString = "" Then
                         If item.ImageIndex = 1 Then
                             item.Enabled = True
                         Else
