@@ -197,7 +197,11 @@ Partial Public Class frmImpData
             ' A cancelled save dialog returns "", which ends the export with no message.
             If filename = "" Then Exit Sub
             Dim flg As Boolean = ExportExcel(grVwMain, filename, "All")
-            XtraMessageBox.Show(Me, "Data Exported Successfully", "Success - " & Text, MessageBoxButtons.OK)
+            If flg Then
+                XtraMessageBox.Show(Me, "Data Exported Successfully", "Success - " & Text, MessageBoxButtons.OK)
+            Else
+                XtraMessageBox.Show(Me, "Data Export Failed", "Error - " & Text, MessageBoxButtons.OK)
+            End If
         Else
             Dim dtOCCPeriod As DataTable = GridDataTable(grVwMain)
             PrepareGridAndExport(dtOCCPeriod, Me, True, Nothing, Nothing, False, True, False)
