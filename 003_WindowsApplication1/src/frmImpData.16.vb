@@ -41,7 +41,7 @@ Partial Public Class frmImpData
                     p_ErrorMessage = p_ErrorMessage & Chr(13) & "請檢查資料庫是否已設置密碼"
                 ElseIf .Number = 1005 Then
                     p_ErrorMessage = p_ErrorMessage & Chr(13) & "請檢查資料庫是否已安裝驅動不對"
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage = p_ErrorMessage & Chr(13) & "連接字串錯誤"
                 ElseIf .Number = 1017 Then
                     p_ErrorMessage = p_ErrorMessage & Chr(13) & "請檢查用戶名和密碼是否正確"
