@@ -120,9 +120,9 @@ Partial Public Class frmImpData
                 .Properties.ValueMember = DPCol.DPName
                 .Properties.DropDownRows = 3
                 ' This selects the first lookup row. If the lookup returns no rows, EditValue is
-                ' Nothing, the ToString call below throws, and the rest of the setup is skipped.
+                ' Nothing and pdpname is set to an empty string.
                 .ItemIndex = 0
-                pdpname = .EditValue.ToString
+                pdpname = Convert.ToString(.EditValue)
                 msub = MdiCaptn
                 ' Only the first matching branch runs, so a caption listed in an earlier branch
                 ' never reaches a later one.
