@@ -165,12 +165,13 @@ Partial Public Class frmImpData
                 End If
             End With
             EmpTab.Dispose()
-            ' The shared connection is closed here only when every step above succeeded.
+            ' The shared connection is closed here, or in the Catch if a step above failed.
             A.CommonModule.gConnection.gcConn.Close()
         Catch ex As Exception
             ' An error is reported against this form. The grid may be left partly configured,
             ' depending on the step that failed.
             A.CommonModule.HandleError(ex, Me)
+            A.CommonModule.gConnection.gcConn.Close()
         End Try
 
     End Sub
