@@ -284,7 +284,6 @@ End Select
 
 ' BestFitColumns runs after the fixed widths are set and resizes the columns to fit their content.
 grVwMain.BestFitColumns()
-dtGrComImp.Clear()
 Catch ex As Exception
 Call LD.ShowError(ex, Me)
 End Try
