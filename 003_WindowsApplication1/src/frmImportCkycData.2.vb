@@ -100,7 +100,7 @@ Public Class frmImportCkycData
                     mcfile = frmMenu.Cmdlg.SafeFileName
                     mcSourceFile = frmMenu.Cmdlg.FileName
                     If mcfile = "" Then Exit Sub
-                    If Not Ftp_Transfer(mcSourceFile, gcHostname, Nothing, Nothing, CInt(gcFTPportnumber), "DOCUMENT") Then
+                    If Not Ftp_Transfer(mcSourceFile, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") Then
 
                         ZensatroShowMessage("Unable to transfer file through ftp.", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                         Exit Sub
@@ -113,9 +113,9 @@ Public Class frmImportCkycData
 
                     mcSourceFile = frmMenu.Cmdlg.FileName
 
-                    ' The folder is found by cutting "\" plus the file name out of the full path.
+                    ' The folder is taken from the directory part of the full path.
                     ' For example, C:\in\a.pdf gives C:\in.
-                    mcDoccumentdir = Replace(mcSourceFile, "\" + mcfile, "", 1, -1, CompareMethod.Text)
+                    mcDoccumentdir = Path.GetDirectoryName(mcSourceFile)
 
                     Dim filePaths() As String = System.IO.Directory.GetFiles(mcDoccumentdir)
 
@@ -124,7 +124,7 @@ Public Class frmImportCkycData
                     ' the server.
                     For Each filePath In filePaths
 
-                        If Not Ftp_Transfer(filePath, gcHostname, Nothing, Nothing, CInt(gcFTPportnumber), "DOCUMENT") Then
+                        If Not Ftp_Transfer(filePath, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") Then
 
                             ZensatroShowMessage("Unable to transfer file through ftp.", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                             Exit Sub
@@ -284,14 +284,18 @@ Public Class frmImportCkycData
 
             lcwrite = lcData.Substring(2)
             lcstrfilename = gcLocalOutPutFolder & "/" & lcfilename
-            If (File.Exists(lcstrfilename)) Then
-                File.Delete(lcstrfilename)
-            End If
+            Try
+                If (File.Exists(lcstrfilename)) Then
+                    File.Delete(lcstrfilename)
+                End If
 
-            sw = New StreamWriter(lcstrfilename, False)
-            sw.WriteLine(lcwrite)
-            sw.Close()
-            Process.Start(lcstrfilename)
+                sw = New StreamWriter(lcstrfilename, False)
+                sw.WriteLine(lcwrite)
+                sw.Close()
+                Process.Start(lcstrfilename)
+            Catch ex As Exception
+                CatchOperations(ex, Me)
+            End Try
         End If
 
     End Sub
