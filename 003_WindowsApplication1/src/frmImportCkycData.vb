@@ -101,7 +101,7 @@ Public Class frmImportCkycData
 
                     ' On failure nothing is imported and the user is asked to close the open
                     ' document.
-                    If Create_Excel(strImportPath, strCKYCpath, Nothing, Nothing, CInt(strComPath), datalayout) = False Then
+                    If Create_Excel(strImportPath, strCKYCpath, Nothing, Nothing, If(strComPath.Trim() = "", 0, CInt(strComPath)), datalayout) = False Then
                         LD_Message("Please close the Document or import excel file.", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
                         Exit Sub
                     End If
@@ -110,9 +110,9 @@ Public Class frmImportCkycData
 
                     If strFileName = "" Then : Exit Sub : End If
                     strImportPath = frmMain.Cmdlg.FileName
-                    ' Strips "\<name>" from the full path to get the folder, for example
+                    ' The folder is the directory part of the full path, for example
                     ' "C:\Sign\a.jpg" gives "C:\Sign".
-                    FileNameSplit = Replace(strImportPath, "\" & strFileName, "")
+                    FileNameSplit = IO.Path.GetDirectoryName(strImportPath)
                     Dim datalayout As String
                     If gstrDataLayout(16) = "L" Then
                         datalayout = "Landscape"
@@ -124,7 +124,7 @@ Public Class frmImportCkycData
                     ' selected one. The loop stops at the first failure, and files already handled
                     ' stay processed.
                     For Each foundFile As String In System.IO.Directory.GetFiles(FileNameSplit)
-                        If Create_Excel(foundFile, strCKYCpath, Nothing, Nothing, CInt(strComPath), datalayout) = False Then
+                        If Create_Excel(foundFile, strCKYCpath, Nothing, Nothing, If(strComPath.Trim() = "", 0, CInt(strComPath)), datalayout) = False Then
                             Dim ldresult As DialogResult = LD_Message("Please close the Document or import excel file.", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
                             Exit Sub
                         End If
@@ -245,14 +245,18 @@ Public Class frmImportCkycData
             ' "Signature_DefaultData.csv", and opened with its associated application.
             file = gstrSysPath + "\" + strfile
 
-            If System.IO.File.Exists(file) = True Then
-                System.IO.File.Delete(file)
-            End If
-            Dim sr As IO.StreamWriter = New IO.StreamWriter(file, False)
-            sr.WriteLine(exl)
-            sr.Close()
+            Try
+                If System.IO.File.Exists(file) = True Then
+                    System.IO.File.Delete(file)
+                End If
+                Dim sr As IO.StreamWriter = New IO.StreamWriter(file, False)
+                sr.WriteLine(exl)
+                sr.Close()
 
-            Dim p As Process = Process.Start(file)
+                Dim p As Process = Process.Start(file)
+            Catch ex As Exception
+                ErrorMsge(ex, Me)
+            End Try
         End If
         al.Clear()
     End Sub
