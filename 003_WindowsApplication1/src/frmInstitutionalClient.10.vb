@@ -181,10 +181,10 @@ Partial Public Class frmInstitutionalClient
             If Fs_User = "" Then
                 Exit Sub
             End If
-            ' This click handler tests "SBU DP", while focus change and row click test "CR POA".
+            ' This click handler tests "CR POA", as focus change and row click do.
             ' Each event overwrites Editable, so whichever handler ran last decides whether the
             ' grid can be edited.
-            If GrvwInstitutional.GetRowCellValue(GrvwInstitutional.FocusedRowHandle, "branchTypename") = "SBU DP" Then
+            If GrvwInstitutional.GetRowCellValue(GrvwInstitutional.FocusedRowHandle, "branchTypename") = "CR POA" Then
                 GrvwInstitutional.OptionsBehavior.Editable = False
 
             Else
