@@ -213,12 +213,15 @@ Partial Public Class frmInstitutionalClient
         End If
         ldtSearchResults = ldGetDataTable(lcQuery, gcQueryType, gcUserID, gcServer(0), lcstringtowrite, gccdbfile)
         If Not ldtSearchResults Is Nothing Then
-            ' With no rows or no table, DataSource is left as it was, so the grid still shows the
-            ' previous client's rows.
+            ' With no rows or no table, the grid is cleared so no earlier client's rows remain.
             If ldtSearchResults.Rows.Count > 0 Then
                 GrConInstitutional.DataSource = ldtSearchResults.DefaultView
                 GrvwInstitutional.BestFitColumns()
+            Else
+                GrConInstitutional.DataSource = ldtSearchResults.DefaultView
             End If
+        Else
+            GrConInstitutional.DataSource = Nothing
         End If
     End Sub
 
