@@ -192,7 +192,7 @@ Partial Public Class frmInstitutionalClient
                         leContractdelivery.EditValue = ""
                         leContractdelivery.Text = ""
                 End Select
-                ctxt6A7Abankcode.Text = Trim(Ds.Rows(0).Item("ldclientba_custodiansebi").ToString())
+                ctxt6A7Abankcode.Text = Trim(Ds.Rows(0).Item("ac_banksortcode").ToString())
                 ' This flag is compared with the literal "Y" rather than gcI.
                 ctxt6A7Ataxesinclusive.Checked = IIf(Ds.Rows(0).Item("AC_6A_7A_TAX_ON").ToString = "Y", CheckState.Checked, CheckState.Unchecked)
                 ctxtSEBIregistration.Text = Trim(Ds.Rows(0).Item("AC_SEBI_REGISTERATION_NO").ToString())
