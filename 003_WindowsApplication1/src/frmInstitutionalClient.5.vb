@@ -20,7 +20,7 @@ Partial Public Class frmInstitutionalClient
             lsSQL = lsSQL & vbCrLf & "  cditms.itm_nme as DocumentOf,"
             lsSQL = lsSQL & vbCrLf & "  cdicot.cot_nme as Contact_Person,"
             lsSQL = lsSQL & vbCrLf & "  cdicot.cot_ctyp as Contact_Type,"
-            lsSQL = lsSQL & vbCrLf & "  ccdcbr.cbr_nme as Client_Corp,"
+            lsSQL = lsSQL & vbCrLf & "  cdicbr.cbr_nme as Client_Corp,"
             lsSQL = lsSQL & CCMService.Common.cc_FromStr
             ' The right join keeps each contact with sequence 1 and status other than '9' even
             ' without a matching client row. The corp join is a left join, so a missing corp gives
