@@ -59,7 +59,7 @@ Partial Public Class frmInstitutionalClient
 
                 ' False overwrites any existing file of the same name. Encoding.Default writes
                 ' with the machine's ANSI code page, not UTF-8.
-                Dim sw As New StreamWriter(A.c7f04194d4a9fa2e68032f4981205acf0.c596efb06406ad732749e7802ed08e9f6 & filepath, False, System.Text.Encoding.Default)
+                Using sw As New StreamWriter(A.c7f04194d4a9fa2e68032f4981205acf0.c596efb06406ad732749e7802ed08e9f6 & filepath, False, System.Text.Encoding.Default)
                 ' Rows are written in grid order, and the loop stops at the first row whose key
                 ' cell is blank, so rows after a blank key are never exported.
                 For ic As Integer = 0 To GrvwInstitutional.RowCount - 1
@@ -137,6 +137,7 @@ Partial Public Class frmInstitutionalClient
                 ' The writer must be closed before the transfer below, so that all buffered lines
                 ' are on disk when the file is copied.
                 sw.Close()
+                End Using
 #End Region
                 ' Everything after this, including the settings save and the reload, runs only
                 ' when the transfer reports True. Otherwise the method ends with no message.
@@ -199,9 +200,14 @@ Partial Public Class frmInstitutionalClient
                     ' The export file name in the list lets this routine find the file just
                     ' transferred, so the file step must stay ahead of this call.
                     ss1 = A.c6fed5ebee57f1c32260f976a45f3a2b4.c82dbd871a380ed9d576989a0d036527b(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4656996), strArraylist, A.c7f04194d4a9fa2e68032f4981205acf0.ce5e8b0f8e50cced981c60adbff5b6a8f, A.c7f04194d4a9fa2e68032f4981205acf0.c74fbbcea1f7cab9c4ae6d7f2590d5c99, A.c7f04194d4a9fa2e68032f4981205acf0.ce03666fac0abc2e8c311528751e0dcd2(0), 1)
-                    ' The save call above has already run by this point. With a blank code only a
-                    ' fixed message is shown, and the returned status is not checked.
+                    ' The save call above has already run by this point. With a blank code a
+                    ' failure status shows the reply's message and returns; otherwise a fixed
+                    ' message is shown.
                     If ctxtLDcode.Text = "" Then
+                        If (ss1.Substring(0, 2) <> A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2104)) Then
+                            XtraMessageBox.Show(ss1.Substring(2), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1127371) & Me.Text, MessageBoxButtons.OK)
+                            Return
+                        End If
                         Dim results As DialogResult = XtraMessageBox.Show(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4657053), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1127371) & Me.Text, MessageBoxButtons.OK)
                         Me.c5ac676c6f0e39c774f65b8c11d4a919f()
                     Else
