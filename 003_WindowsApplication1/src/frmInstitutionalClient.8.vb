@@ -112,7 +112,7 @@ Partial Public Class frmInstitutionalClient
 
                         ' Only the first row matching the contract code supplies values. Any
                         ' further matches are ignored.
-                        foundRows = dtCE.Select(expression)
+                        foundRows = If(dtCE.Columns.Contains("contractcode"), dtCE.Select(expression), New DataRow() {})
 
                         If foundRows.Length > 0 Then
                             contCodes = contCodes + foundRows(0).Item("contractversionvalue").ToString.Trim + "+"
