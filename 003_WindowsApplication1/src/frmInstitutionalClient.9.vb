@@ -23,7 +23,7 @@ Partial Public Class frmInstitutionalClient
                 End If
             End If
             If e.KeyCode = System.Windows.Forms.Keys.F10 Then
-                Dim frmquicksearch As New frmQuickSearch
+                Using frmquicksearch As New frmQuickSearch
                 frmquicksearch.SendToBack()
                 frmquicksearch.mcloption = ClientModule.ForView
                 frmquicksearch.MdiParent = Nothing
@@ -49,6 +49,7 @@ Partial Public Class frmInstitutionalClient
                 ' Loading replaces the field values, so the enable state for the current mode is
                 ' applied again afterwards.
                 LD_EnableDisableControl(mcmode)
+                End Using
             End If
 
         Catch ex As Exception
@@ -72,7 +73,7 @@ Partial Public Class frmInstitutionalClient
             ' The client held in mcclientcode is reloaded after clearing, so a reset returns to
             ' the saved values rather than to an empty form.
             LD_LoadData(mcclientcode)
-            LD_MenuEnableDisable(mcmode, leldfirmname.EditValue.ToString())
+            LD_MenuEnableDisable(mcmode, Convert.ToString(leldfirmname.EditValue))
             btnTransmitInLD.Enabled = True
 
         Catch ex As Exception
@@ -150,7 +151,7 @@ Partial Public Class frmInstitutionalClient
                 lcaccounttype = CCMService.Common.CommonCryptoEngine.EncryptSql(lcaccounttype, G_EncType)
                 CCMService.Common.Logger.WriteLog(LogCategory.SPButtonClick, "Start-Execute LD_LookUPEdit with encrypt text: " & lcaccounttype)
             End If
-            ldtaccttype = LD_GetClientData(lcaccounttype, DestCon, DestSchema, DestParams(0), strCodesWebsrv, Nothing)
+            ldtaccttype = LD_GetClientData(lcaccounttype, DestCon, DestSchema, DestParams(0), strCodesWebsrv, G_Encrypt)
 
             ' When rows come back, the first row's siacctrelcode replaces mcclientcode, and that
             ' client is loaded over any record loaded earlier.
@@ -257,8 +258,8 @@ Partial Public Class frmInstitutionalClient
             ' Columns are added only on the first call. Later calls rebind the data but keep the
             ' existing columns.
             If .Properties.Columns.Count = 0 Then
-                .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("firmname", 20, ClientModule.DisplayCode))
-                .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("firmcode", 20, ClientModule.FirmName))
+                .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("firmname", 20, ClientModule.FirmName))
+                .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("firmcode", 20, ClientModule.DisplayCode))
             End If
             .Properties.DisplayMember = "firmname"
             .Properties.ValueMember = "firmcode"
