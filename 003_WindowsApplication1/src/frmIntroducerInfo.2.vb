@@ -44,7 +44,7 @@ Partial Public Class frmIntroducerInfo
         Try
             GC.Collect()
             If ctxtIntroducerCode.Text.Trim <> "" Then
-                Dim frmBrowse As New FrmCommonBrowse
+                Using frmBrowse As New FrmCommonBrowse
                 Dim lcQuery As String = lcMasterOther.getIntroducerInfo(modGlobal.gcCompanyCode, 1, "", "", modGlobal.gcFinYear)
                 With frmBrowse
                     .pcBrowFormCap = ""
@@ -61,6 +61,7 @@ Partial Public Class frmIntroducerInfo
                     dnFillDisplay.Position = CInt(frmBrowse.pnNetPosition)
                     grvwIntroducerMaster.FocusedRowHandle = CInt(frmBrowse.pnNetPosition)
                 End With
+                End Using
             Else
                 XtraMessageBox.Show("", "" & Text, MessageBoxButtons.OK)
             End If
