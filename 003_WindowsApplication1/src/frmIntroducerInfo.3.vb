@@ -62,10 +62,10 @@ Partial Public Class frmIntroducerInfo
         Dim lstring As String
         Try
             lstring = XtraMessageBox.Show(M_Find_Record, Application_Name & Me.Text, MessageBoxButtons.YesNoCancel)
-            WaitForm.Instance.Visible = True
             ' XtraMessageBox returns a DialogResult, and its Yes, No and Cancel values (6, 7, 2)
             ' equal vbYes, vbNo and vbCancel, so the string comparisons below still match.
             If lstring = vbYes Then
+                WaitForm.Instance.Visible = True
                 Dim lstrsql As ArrayList = New ArrayList
                 lstrsql.Add("SELECT ")
                 lstrsql.Add(CONST_COLUMN_INTRODUCER_CODE & ", ")
