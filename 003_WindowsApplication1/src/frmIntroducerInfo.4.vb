@@ -134,6 +134,7 @@ Partial Public Class frmIntroducerInfo
                   Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(mIntroducerCode_already_exists, TitleMessage & Me.Text, MessageBoxButtons.OK)
                   e.Cancel = True
                End If
+               drDispReader.Close()
             End If
          End If
       Catch ex As Exception
@@ -226,6 +227,7 @@ Partial Public Class frmIntroducerInfo
                   Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(mPAN_already_exists, TitleMessage & Me.Text, MessageBoxButtons.OK)
                   e.Cancel = True
                End If
+               drDispReader.Close()
             ElseIf flgAddEditStatus = mEdit Then
                strSQL = GetIntroducerInfo(gCompanyName, 2, ctxtIntroducerCode.Text, ctxtIntroducerPan.Text, mP)
                drDispReader = LD_DataReader(strSQL, gDBServerType, gConnectionString, gCon(0), C, Nothing, mP)
@@ -233,6 +235,7 @@ Partial Public Class frmIntroducerInfo
                   Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(mPAN_already_used, TitleMessage & Me.Text, MessageBoxButtons.OK)
                   e.Cancel = True
                End If
+               drDispReader.Close()
             End If
          End If
       Catch ex As Exception
