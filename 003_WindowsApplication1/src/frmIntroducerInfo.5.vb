@@ -40,24 +40,30 @@ Partial Public Class frmIntroducerInfo
     End Sub
 
     ''' <summary>
-    ''' This runs before the grid moves focus, so the neighbouring row is loaded here with index
-    ''' plus or minus one.
+    ''' This runs before the grid moves focus, so the neighbouring visible row is loaded here.
     ''' </summary>
     Private Sub grIntroducerMasterDetails_ProcessGridKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grIntroducerMasterDetails.ProcessGridKey
         Try
+            If User = "ADD" Or User = "EDIT" Then Return
             Dim index As Integer
             index = grvwIntroducerMaster.GetFocusedDataSourceRowIndex
             If e.KeyCode = Keys.Down Then
 
                 If Not grvwIntroducerMaster.IsLastRow Then
-                    FillData(Introducer.Rows(index + 1).Item(0).ToString)
-                    dnFillDisplay.Position = index + 1
+                    index = grvwIntroducerMaster.GetDataSourceRowIndex(grvwIntroducerMaster.GetVisibleRowHandle(grvwIntroducerMaster.GetVisibleIndex(grvwIntroducerMaster.FocusedRowHandle) + 1))
+                    If index >= 0 Then
+                        FillData(Introducer.Rows(index).Item(0).ToString)
+                        dnFillDisplay.Position = index
+                    End If
                 End If
 
             ElseIf e.KeyCode = Keys.Up Then
                 If Not grvwIntroducerMaster.IsFirstRow Then
-                    FillData(Introducer.Rows(index - 1).Item(0).ToString)
-                    dnFillDisplay.Position = index - 1
+                    index = grvwIntroducerMaster.GetDataSourceRowIndex(grvwIntroducerMaster.GetVisibleRowHandle(grvwIntroducerMaster.GetVisibleIndex(grvwIntroducerMaster.FocusedRowHandle) - 1))
+                    If index >= 0 Then
+                        FillData(Introducer.Rows(index).Item(0).ToString)
+                        dnFillDisplay.Position = index
+                    End If
                 End If
             End If
 
