@@ -303,8 +303,8 @@ Public Class frmIntroducerInfo
         With Me
             Try
                 lcAllowSave = XtraMessageBox.Show("Do You Want To Save", "ZENSATRO" & " - " & Me.Text, MessageBoxButtons.YesNoCancel)
-                WaitForm.Instance("Loading...", Me) = True
                 If lcAllowSave = vbYes Then
+                    WaitForm.Instance("Loading...", Me) = True
                     larrInputParam = New ArrayList
                     With larrInputParam
                         .Add("Oresult¥O¥C¥")
@@ -348,10 +348,13 @@ Public Class frmIntroducerInfo
                         Me.mCucat = ""
                     End If
                 ElseIf lcAllowSave = vbNo Then
-                    ' No keeps the form editable with the code box locked and the mode set to "U".
-                    Me.mCucat = "U"
+                    ' No keeps the form editable in its current mode. Outside Add the code box is
+                    ' locked and the mode set to "U".
                     moLdcommFunc.LD_EnableChange(Me, True)
-                    ctxtIntroducerCode.Enabled = False
+                    If Me.mCucat <> "I" Then
+                        Me.mCucat = "U"
+                        ctxtIntroducerCode.Enabled = False
+                    End If
                 ElseIf lcAllowSave = vbCancel Then
                     Me.mCucat = ""
                     moLdcommFunc.LD_EnableChange(Me, False)
@@ -382,7 +385,7 @@ Public Class frmIntroducerInfo
     Private Sub frmIntroducerInfo_frmSearch() Handles Me.frmSearch
         Try
             If Not ctxtIntroducerCode.Text.Trim = "" Then
-                Dim frm As New frmCommonSearch
+                Using frm As New frmCommonSearch
                 Dim lcSQl As String = ""
                 Dim lcArr() As String
                 lcSQl &= " Select tblIntroducer.cIntroducercode as ""Introducer Code"","
@@ -406,6 +409,7 @@ Public Class frmIntroducerInfo
                     dnFillDisplay.Position = frm.pnNetPosition
                     grvwIntroducerMaster.FocusedRowHandle = frm.pnNetPosition
                 End With
+                End Using
             Else
                 XtraMessageBox.Show("Data does not Exists", "ZENSATRO" & " - " & Me.Text, MessageBoxButtons.OK)
             End If
@@ -635,6 +639,7 @@ Public Class frmIntroducerInfo
                     XtraMessageBox.Show("Introducer already Exists in Introducer Master", "ZENSATRO" & " - " & Me.Text, MessageBoxButtons.OK)
                     e.Cancel = True
                 End If
+                lotmpIntroducer.Close()
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
@@ -728,6 +733,7 @@ Public Class frmIntroducerInfo
                         XtraMessageBox.Show("PAN Number already Exists in Introducer Master", "ZENSATRO" & " - " & Me.Text, MessageBoxButtons.OK)
                         e.Cancel = True
                     End If
+                    lotmpIntroducer.Close()
                 ElseIf Me.mCucat = "U" Then
                     lcSQl = ""
                     lcSQl &= " Select tblIntroducer.cPanNumber as cPanNumber From tblIntroducer tblIntroducer Where tblIntroducer.cPannumber = '" & Replace(ctxtIntroducerPan.Text, "'", "''") & "' "
@@ -739,6 +745,7 @@ Public Class frmIntroducerInfo
                         XtraMessageBox.Show("PAN Number already Exists in Introducer Master", "ZENSATRO" & " - " & Me.Text, MessageBoxButtons.OK)
                         e.Cancel = True
                     End If
+                    lotmpIntroducer.Close()
                 End If
             End If
         Catch ex As Exception
@@ -813,19 +820,26 @@ Public Class frmIntroducerInfo
     Private Sub grIntroducerMasterDetails_ProcessGridKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grIntroducerMasterDetails.ProcessGridKey
         Dim lnActRecord As Integer
         Try
-            ' This is the focused index before the grid acts on the key. Down loads index + 1 and
-            ' Up loads index - 1, with the first and last rows guarded by IsFirstRow and
-            ' IsLastRow.
-            lnActRecord = grvwIntroducerMaster.GetFocusedDataSourceRowIndex()
+            ' Arrow keys in the grid during Add or Edit must not overwrite the entry in progress.
+            If Me.mCucat = "I" Or Me.mCucat = "U" Then
+                Exit Sub
+            End If
+            ' This is the focused row handle before the grid acts on the key; handles follow the
+            ' shown (sorted) order. Down loads the next shown row and Up the previous one, mapped
+            ' back to the data-source index, with the first and last rows guarded by IsFirstRow
+            ' and IsLastRow.
+            lnActRecord = grvwIntroducerMaster.FocusedRowHandle
             If e.KeyCode = Keys.Down Then
                 If Not grvwIntroducerMaster.IsLastRow Then
-                    DisplayRecords(moGridSet.Rows(lnActRecord + 1).Item(0).ToString)
-                    dnFillDisplay.Position = lnActRecord + 1
+                    lnActRecord = grvwIntroducerMaster.GetDataSourceRowIndex(lnActRecord + 1)
+                    DisplayRecords(moGridSet.Rows(lnActRecord).Item(0).ToString)
+                    dnFillDisplay.Position = lnActRecord
                 End If
             ElseIf e.KeyCode = Keys.Up Then
                 If Not grvwIntroducerMaster.IsFirstRow Then
-                    DisplayRecords(moGridSet.Rows(lnActRecord - 1).Item(0).ToString)
-                    dnFillDisplay.Position = lnActRecord - 1
+                    lnActRecord = grvwIntroducerMaster.GetDataSourceRowIndex(lnActRecord - 1)
+                    DisplayRecords(moGridSet.Rows(lnActRecord).Item(0).ToString)
+                    dnFillDisplay.Position = lnActRecord
                 End If
             End If
         Catch ex As Exception
