@@ -87,9 +87,8 @@ Partial Public Class frmInward
                     ' the earlier values stay on screen.
                     If dtOutward.Rows(0)(4).ToString.Trim <> "" Then
                         ctxtInstatus.Text = dtOutward.Rows(0)(4).ToString()
-                        ' Keeps the first 10 characters of the opening date; a value shorter than
-                        ' 10 characters throws and lands in the error handler.
-                        sblblOutAcOpendt.Text = dtOutward.Rows(0)(7).ToString.Trim.Substring(0, 10)
+                        ' Keeps at most the first 10 characters of the opening date.
+                        sblblOutAcOpendt.Text = Microsoft.VisualBasic.Strings.Left(dtOutward.Rows(0)(7).ToString.Trim, 10)
 
                     End If
                 End If
@@ -152,17 +151,17 @@ Partial Public Class frmInward
 
                             ElseIf Val(dtacckgerledger.Rows(0)(14)) < 0 Then
                                 ' Trim("-"c) drops the sign, so "-250" shows as "250 DR".
-                                sblblInledger.Text = sblblInledger.Text + dtacckgerledger.Rows(0)(14).ToString().Trim("-"c) + " DR"
+                                sblblInledger.Text = sblblInledger.Text + " " + dtacckgerledger_sum.Rows(i)(4) + " : " + dtacckgerledger.Rows(0)(14).ToString().Trim("-"c) + " DR"
                             End If
                         End If
                     ElseIf Intcode = "O" Then
                         If dtacckgerledger.Rows.Count > 0 Then
-                            If dtacckgerledger.Rows.Count > 0 And dtacckgerledger.Rows(0)(14).ToString().Trim <> "" Then
+                            If dtacckgerledger.Rows(0)(14).ToString().Trim <> "" AndAlso Val(dtacckgerledger.Rows(0)(14)) > 0 Then
                                 sblblOutledger.Text = sblblOutledger.Text + " " + dtacckgerledger_sum.Rows(i)(4) + " : " + dtacckgerledger.Rows(0)(14).ToString() + " CR"
 
                             ElseIf Val(dtacckgerledger.Rows(0)(14)) < 0 Then
 
-                                sblblOutledger.Text = dtacckgerledger.Rows(0)(14).ToString().Trim("-"c) + " DR"
+                                sblblOutledger.Text = sblblOutledger.Text + " " + dtacckgerledger_sum.Rows(i)(4) + " : " + dtacckgerledger.Rows(0)(14).ToString().Trim("-"c) + " DR"
                             End If
                         End If
                     End If
