@@ -20,9 +20,9 @@ Partial Public Class frmInward
 
     Private Sub WriteDetailsFile()
         Dim a, e As Integer
+        Dim swFile As StreamWriter = Nothing
         Try
             Dim strFilePath As String
-            Dim swFile As StreamWriter
             If intTabMode = 1 Then
                 ' After either loop, e is the count of leading rows whose key column is non-blank;
                 ' with no blank key it ends at RowCount. For example, 5 rows with row 3 blank
@@ -85,6 +85,8 @@ Partial Public Class frmInward
             swFile.Close()
         Catch ex As Exception
             modGlobal.ShowError(ex, Me)
+        Finally
+            If swFile IsNot Nothing Then swFile.Close()
         End Try
     End Sub
 
@@ -147,7 +149,7 @@ Partial Public Class frmInward
             If CDbl(leInDocumentType.GetColumnValue(StringTable.GetString(1432713)).ToString().Trim()) = 1 Then
                 Exit Sub
             End If
-            Dim frmSearch As New frmCommonSearch
+            Using frmSearch As New frmCommonSearch
             If strMode = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
                 frmSearch.pnAcType = CInt(leInAccountType.GetColumnValue(StringTable.GetString(1374546)))
@@ -165,6 +167,7 @@ Partial Public Class frmInward
                     ctxtInAcSpecificCode.Text = arrValues(1).ToString()
                 End If
             End If
+            End Using
         Catch ex As Exception
             modGlobal.ShowError(ex, Me)
         End Try
