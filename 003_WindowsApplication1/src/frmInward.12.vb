@@ -68,9 +68,8 @@ Partial Public Class frmInward
                     ctxtInresnumber.Text = dtClientDetails.Rows(0)("PSTDNo").ToString
                     ctxtInMobileno.Text = dtClientDetails.Rows(0)("PMnoOne").ToString
                     ctxtInOfficeno.Text = dtClientDetails.Rows(0)("POffNo").ToString
-                    ' Keeps the first 10 characters of the trimmed open date; a shorter value
-                    ' raises an exception that the Catch below reports.
-                    sblblInAcOpendt.Text = dtClientDetails.Rows(0)("Account_Opendate").ToString().Trim().Substring(0, 10)
+                    ' Keeps at most the first 10 characters of the trimmed open date.
+                    sblblInAcOpendt.Text = Microsoft.VisualBasic.Strings.Left(dtClientDetails.Rows(0)("Account_Opendate").ToString().Trim(), 10)
                     leInAccountType.EditValue = dtClientDetails.Rows(0)("ClientStatus").ToString
                     leInAccountType.Text = dtClientDetails.Rows(0)("ClrStsDescription").ToString
                     ' checkNSECMExchange is set before checkdetailsFillForInward runs.
@@ -117,7 +116,7 @@ Partial Public Class frmInward
                     ctxtOutresnumber.Text = dtClientDetails.Rows(0)("PSTDNo").ToString
                     ctxtOutMobileno.Text = dtClientDetails.Rows(0)("PMnoOne").ToString
                     ctxtOutOfficeno.Text = dtClientDetails.Rows(0)("POffNo").ToString
-                    sblblOutAcOpendt.Text = dtClientDetails.Rows(0)("Account_Opendate").ToString().Trim().Substring(0, 10)
+                    sblblOutAcOpendt.Text = Microsoft.VisualBasic.Strings.Left(dtClientDetails.Rows(0)("Account_Opendate").ToString().Trim(), 10)
                     ' The outward side loads call details by the form code typed by the user, not
                     ' by a code from the lookup result.
                     Get_Incalldetails(ctxtOutFormcode.Text.ToString().Trim(), "I"c)
@@ -145,7 +144,7 @@ Partial Public Class frmInward
                 ' back on the client code; other users carry on with manual entry.
                 If CommonMod.UserDetails(16) = branchCode.Default_branchCode Or CommonMod.UserDetails(16) = branchCode.Securities_branchCode Then
                     XtraMessageBox.Show(FormMessages.enmSettelmentNoFound, CommonMod.dbFields.MessageCaption & Text, MessageBoxButtons.OK, MessageBoxIcon.Hand)
-                    ctxtInClientCode.Focus()
+                    If intInOutFlag = 1 Then ctxtInClientCode.Focus() Else ctxtOutClientCode.Focus()
                     Exit Sub
                 End If
             End If
@@ -236,9 +235,9 @@ Partial Public Class frmInward
                     DisplayInwardRecords(CStr(grvwInwardDetails.GetRowCellValue(rowHandle, clminTransactionNo.FieldName)))
                     ' Double-click also loads rejected remarks; arrow-key navigation does not.
                     ctxtRejectedRemarks(CStr(grvwInwardDetails.GetRowCellValue(rowHandle, clminTransactionNo.FieldName)))
-                    ' The navigator is set to the grid row handle, so both point at the same
-                    ' index.
-                    DnFillDisplayIn.Position = rowHandle
+                    ' The navigator is set to the data source index of the grid row, so both
+                    ' point at the same record.
+                    DnFillDisplayIn.Position = grvwInwardDetails.GetDataSourceRowIndex(rowHandle)
                 Else
                     Exit Sub
                 End If
@@ -270,7 +269,7 @@ Partial Public Class frmInward
                 End If
                 If grvwInwardDetails.GetRowCellValue(rowHandle, clminTransactionNo.FieldName).ToString.Trim <> "" Then
                     DisplayInwardRecords(CStr(grvwInwardDetails.GetRowCellValue(rowHandle, clminTransactionNo.FieldName)))
-                    DnFillDisplayIn.Position = rowHandle
+                    DnFillDisplayIn.Position = grvwInwardDetails.GetDataSourceRowIndex(rowHandle)
                 Else
                     Exit Sub
                 End If
