@@ -29,9 +29,9 @@ Partial Public Class frmInward
                 End If
                 If Me.grvwInwardDetails.GetRowCellValue(lnRowHandle, Me.getpbxColumnName).ToString.Trim <> "" Then
                     DisplayInwardRecords(Me.grvwInwardDetails.GetRowCellValue(lnRowHandle, Me.getpbxColumnName))
-                    ' Moves the navigator to the same index as the clicked grid row, so both must
-                    ' list rows in the same order.
-                    Me.DnFillDisplayIn.Position = lnRowHandle
+                    ' Moves the navigator to the data source index of the clicked grid row, so both
+                    ' point at the same record.
+                    Me.DnFillDisplayIn.Position = Me.grvwInwardDetails.GetDataSourceRowIndex(lnRowHandle)
                 Else
                     Exit Sub
                 End If
@@ -140,7 +140,7 @@ Partial Public Class frmInward
         Try
 
 
-            Dim objfrm As New frmCommonSearch
+            Using objfrm As New frmCommonSearch
             ' With no mode set, F2 does nothing.
             If Me.pcwhatInward = "" Then
                 Exit Sub
@@ -166,6 +166,7 @@ Partial Public Class frmInward
 
 
             End Select
+            End Using
             Exit Sub
 
         Catch ex As Exception
