@@ -64,6 +64,7 @@ Partial Public Class frmInward
             If (StrOprType = EOprType.Add Or StrOprType = EOprType.AddWithDataCopy) AndAlso ctxtInPAN.Text.ToString.Trim = "" Then
                 XtraMessageBox.Show("Please Provide PAN Code ", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ctxtInPAN.Focus()
+                e.Cancel = True
                 Exit Sub
             End If
 
