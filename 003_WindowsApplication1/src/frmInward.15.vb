@@ -31,6 +31,7 @@ Partial Public Class frmInward
             Dim msg As DialogResult
             Dim objCommonFunctions As New LDcommonFunctions
             If Not objCommonFunctions.LD_EmailCheck(ctxtInEmailID.Text, True) Then
+                e.Cancel = True
                 ctxtInEmailID.Focus()
                 Exit Sub
             End If
@@ -153,7 +154,7 @@ Partial Public Class frmInward
                             Dim msg As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("NON MANDATORY DOCUMENT.", strAppName & " - " & vbCrLf & Me.Text)
                             grvwDocDetail.FocusedRowHandle = prevRow
                             grvwDocDetail.FocusedColumn = e.PrevFocusedColumn
-                        ElseIf Not (CDate(grvwDocDetail.GetRowCellValue(prevRow, "DOCUMENT_ID").ToString()) > _strSysDate) Then
+                        ElseIf CDate(grvwDocDetail.GetRowCellValue(prevRow, "DOCUMENT_ID").ToString()) > _strSysDate Then
                             Dim msg As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("DOC DATE CAN'T BE GREATER THAN TODAY.", strAppName & " - " & vbCrLf & Me.Text)
                         End If
                     End If
@@ -190,12 +191,16 @@ Partial Public Class frmInward
                 ' row.
                 piceditDoc.DataBindings.Add(New Binding("Image", dt, "DOC_IMG"))
                 Dim dr As DataRow = dt.Rows(0)
-                Dim fs As New FileStream(LorrebexDocs & "PDD00000000" & filenm, FileMode.OpenOrCreate, FileAccess.ReadWrite)
-                ' DOC_IMG holds the zip archive bytes; they are written to disk so Chilkat can
-                ' open the archive from a file.
-                Dim data As Byte() = dt.Rows(0)("DOC_IMG")
-                fs.Write(data, 0, data.Length)
-                fs.Close()
+                Dim fs As New FileStream(LorrebexDocs & "PDD00000000" & filenm, FileMode.Create, FileAccess.ReadWrite)
+                Dim data As Byte()
+                Try
+                    ' DOC_IMG holds the zip archive bytes; they are written to disk so Chilkat can
+                    ' open the archive from a file.
+                    data = dt.Rows(0)("DOC_IMG")
+                    fs.Write(data, 0, data.Length)
+                Finally
+                    fs.Close()
+                End Try
                 fs = Nothing
                 data = Nothing
                 dr = Nothing
@@ -204,8 +209,8 @@ Partial Public Class frmInward
             success = zip.UnlockComponent("CHILKAT_UNLOCK_CODE")
             zip.TempDir = LorrebexDocs
             Dim strpassword As String = ""
-            ' When the query returned no rows, nothing is written, so this opens whatever file
-            ' already sits at that path.
+            ' When the query returned no rows, nothing is written, so no archive is opened.
+            If dt.Rows.Count = 0 Then Exit Sub
             zip.OpenZip(LorrebexDocs & "PDD00000000" & filenm)
             Dim nUnzipResult As Integer = zip.UnzipInto(LorrebexDocs & "INW00000000")
 
@@ -252,7 +257,7 @@ Partial Public Class frmInward
                 getCourierDetl(grvwOutwardDetails.GetRowCellValue(rHandle, "DOC_FOR_NO"))
                 getInward(grvwOutwardDetails.GetRowCellValue(rHandle, "DOC_FOR_NO"))
                 ' Keeps the outward navigator on the row that was double-clicked.
-                DnFillDisplayOut.Position = rHandle
+                DnFillDisplayOut.Position = grvwOutwardDetails.GetDataSourceRowIndex(rHandle)
             End If
         Catch ex As Exception
             HandleException(ex, Me)
