@@ -84,7 +84,7 @@ Partial Public Class frmInward
             System.GC.Collect()
             If TabMain.SelectedTabPageIndex = 3 Then Exit Sub
             If e.KeyCode = Keys.F2 Then
-                Dim cmnQuerybrw As New FrmCommonBrowse
+                Using cmnQuerybrw As New FrmCommonBrowse
                 Dim strquery As String
 
                 strquery = ccmobj.getInwardfill(mP_DBType, 6, TABCNT1, pcModuleCode, 1, JoinFields("", ""), "", mP_DBConnformOracle)
@@ -97,6 +97,7 @@ Partial Public Class frmInward
                 Dim obj As DialogResult = cmnQuerybrw.ShowDialog(Me)
                 If cmnQuerybrw.pcBrowRetString = String.Empty Then Exit Sub
                 ctxtoutInNo.Text = cmnQuerybrw.pcBrowRetString
+                End Using
             End If
         Catch ex As Exception
             DispError(ex, Me)
@@ -124,7 +125,7 @@ Partial Public Class frmInward
             If grvwOutwardDetails.Columns(0).FieldName <> "INNUMBER" Then Exit Sub
             If grvwOutwardDetails.GetRowCellValue(intCurrRowHandle, "INNUMBER").ToString.Trim <> "" Then
                 fillFromgrvwOutwardDetails(grvwOutwardDetails.GetRowCellValue(intCurrRowHandle, "INNUMBER"))
-                DnFillDisplayOut.Position = intCurrRowHandle
+                DnFillDisplayOut.Position = grvwOutwardDetails.GetDataSourceRowIndex(intCurrRowHandle)
             Else
                 Exit Sub
             End If
@@ -143,7 +144,7 @@ Partial Public Class frmInward
             If intCurrRowHandle < 0 Or grvwOutwardDetails.Columns(0).FieldName <> "INNUMBER" Then Exit Sub
             If grvwOutwardDetails.GetRowCellValue(intCurrRowHandle, "INNUMBER").ToString.Trim <> "" Then
                 fillFromgrvwOutwardDetails(grvwOutwardDetails.GetRowCellValue(intCurrRowHandle, "INNUMBER"))
-                DnFillDisplayOut.Position = intCurrRowHandle
+                DnFillDisplayOut.Position = grvwOutwardDetails.GetDataSourceRowIndex(intCurrRowHandle)
             Else
                 Exit Sub
             End If
@@ -236,6 +237,7 @@ Partial Public Class frmInward
 
     Private Sub Setbranchname()
         Try
+            DtRs1 = New DataTable : DtRs2 = New DataTable : DtRs3 = New DataTable
             Dim oledbConn As New LDconnection
             Dim Dtr As New DataTable
             Dim strsqlQuery As String = ""
@@ -261,12 +263,12 @@ Partial Public Class frmInward
 
     Private Sub ctxtInClientCode_KeyDown(ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtInClientCode.KeyDown
         System.GC.Collect()
-        If leInDocumentType.GetColumnValue("DOCTYPE").ToString.Trim = 1 Then
+        If leInDocumentType.GetColumnValue("DOCTYPE") Is Nothing OrElse leInDocumentType.GetColumnValue("DOCTYPE").ToString.Trim = 1 Then
             Exit Sub
         End If
 
         If e.KeyCode = Keys.F2 Then
-            Dim cmnQuerybrw As New FrmCommonBrowse
+            Using cmnQuerybrw As New FrmCommonBrowse
             Dim strquery As String
             strquery = ccmobj.Setbranch(mP_DBType, 4, leInDocumentType.Text.Trim, pcModuleCode, 1, JoinFields("", ""), mP_DBConnformOracle)
             cmnQuerybrw.pcBrowFormCap = Me.Text
@@ -277,6 +279,7 @@ Partial Public Class frmInward
             Dim obj As DialogResult = cmnQuerybrw.ShowDialog(Me)
             If cmnQuerybrw.pcBrowRetString = String.Empty Then Exit Sub
             Sender.Text = cmnQuerybrw.pcBrowRetString
+            End Using
         End If
     End Sub
 
@@ -300,7 +303,7 @@ Partial Public Class frmInward
 
     Private Sub ctxtInBranchCode_KeyDown(ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtOutBranchCode.KeyDown
         Try
-            Dim cmnQuerybrw As New frmCommonSearch
+            Using cmnQuerybrw As New frmCommonSearch
             If tbContType = "" Then
                 Exit Sub
             End If
@@ -316,6 +319,7 @@ Partial Public Class frmInward
                 lblOutBranchName.Text = strArr1(1).ToString
 
             End If
+            End Using
         Catch ex As Exception
             DispError(ex, Me)
         End Try
