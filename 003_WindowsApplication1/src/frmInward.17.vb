@@ -29,10 +29,11 @@ Partial Public Class frmInward
         Try
             ' The trimmed DIC_CODE string is compared with the number 1. Document type 1 turns off
             ' form-code search completely, before the mode or the key is checked.
-            If leOutDocumentType.GetColumnValue("DIC_CODE").ToString.Trim = 1 Then Exit Sub
-            Dim frmSearch As New frmCommonSearch
+            Dim oDicCode As Object = leOutDocumentType.GetColumnValue("DIC_CODE")
+            If oDicCode IsNot Nothing AndAlso oDicCode.ToString.Trim = 1 Then Exit Sub
             If mInwardmode = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
+                Using frmSearch As New frmCommonSearch
                 frmSearch.pnAcType = CInt(leOutAccountType.GetColumnValue("ACT_CODE"))
                 ' The search form reads this global to pick its search. It is cleared after the
                 ' dialog closes so later searches do not reuse it.
@@ -46,6 +47,7 @@ Partial Public Class frmInward
                     ctxtOutFormcode.Text = aValues(0).ToString
                     ctxtOutClientCode.Text = aValues(1).ToString
                 End If
+                End Using
             End If
         Catch ex As Exception
             ErrorHandler(ex, Me)
