@@ -93,7 +93,7 @@ Partial Public Class frmInward
             If strMode = "" Then Exit Sub
             Dim dtResults As New DataTable
             str = String.Empty
-            str = fun.getinwardValidation(CompCode, 1, "", ctxtInAcSpecificCode.Text, "", "", actionTBconn)
+            str = fun.getinwardValidation(CompCode, 1, "", ctxtOutFormcode.Text, "", "", actionTBconn)
             dtResults = FillTable(str, actionTBconn)
             If dtResults.Rows.Count > 0 Then
                 XtraMessageBox.Show(msginwardAppForm)
@@ -109,6 +109,7 @@ Partial Public Class frmInward
             If sender.Text.ToString.Trim.Length < 8 Then
                 XtraMessageBox.Show("Please enter a valid number.", "Validation - " & Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 sender.Focus()
+                e.Cancel = True
             End If
         End If
     End Sub
@@ -142,8 +143,7 @@ Partial Public Class frmInward
         If strMode = "" Then
             Exit Sub
         End If
-        If leInDocumentType.Text.ToString <> "COMPANY" Then
-            XtraMessageBox.Show("Please select a valid document type.", "Validation - " & Text, MessageBoxButtons.OK)
+        If leInDocumentType.Text.ToString = "COMPANY" Then
             Exit Sub
         End If
         If strMode = "ID PROOF" Or strMode = insert Then
@@ -180,7 +180,7 @@ Partial Public Class frmInward
 
         If Session(16) = "FC" Then
             Dim sqlData As String = ""
-            sqlData = fun.getInwardEMAILMOBILE(CompCode, 2, ctxtInMobileno.Text.Trim, ctxtInPAN.Text.Trim, ctxtInClientCode.Text.Trim, leInAccountType.EditValue.ToString, actionTBconn)
+            sqlData = fun.getInwardEMAILMOBILE(CompCode, 2, ctxtInMobileno.Text.Trim, ctxtInPAN.Text.Trim, ctxtInClientCode.Text.Trim, Convert.ToString(leInAccountType.EditValue), actionTBconn)
             Dim dtCheck As DataTable
             dtCheck = FillTable(sqlData, actionTBconn)
             If dtCheck.Rows.Count > 0 Then
@@ -190,6 +190,7 @@ Partial Public Class frmInward
                 frmdisclient.grConClient.DataSource = dtCheck
                 frmdisclient.StartPosition = FormStartPosition.CenterParent
                 frmdisclient.ShowDialog(Me)
+                frmdisclient.Dispose()
                 If XtraMessageBox.Show("Do you want to continue?", "Warning !" & Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                     ctxtInMobileno.Focus()
                 End If
