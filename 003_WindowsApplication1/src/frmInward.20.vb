@@ -104,7 +104,7 @@ Partial Public Class frmInward
         End If
         ' Only rows whose RejDate text starts with the DBCRDATE marker can be toggled; other rows
         ' keep their Rejstatus.
-        If Me.grvwInRejection.GetRowCellValue(Me.grvwInRejection.FocusedRowHandle, "RejDate").ToString().Substring(0, 7).ToUpper() = "DBCRDATE" Then
+        If Me.grvwInRejection.GetRowCellValue(Me.grvwInRejection.FocusedRowHandle, "RejDate").ToString().StartsWith("DBCRDATE", StringComparison.OrdinalIgnoreCase) Then
             If Me.grvwInRejection.GetRowCellValue(Me.grvwInRejection.FocusedRowHandle, "Rejstatus").ToString() = 0 Then
                 ' Rejstatus flips between 1 and 0, and the status box mirrors it: "UserRejected"
                 ' when set, empty when cleared.
@@ -140,7 +140,7 @@ Partial Public Class frmInward
     Private Sub ctxtChecker_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtChecker.KeyDown, ctxtMaker.KeyDown, ctxtChecker2.KeyDown
         Try
             If e.KeyCode = Keys.F2 Then
-                Dim objSearchrcd As New frmCommonSearch
+                Using objSearchrcd As New frmCommonSearch
                 Dim strretruncodesql As String = ""
                 strretruncodesql = objmastersetting.getinwardValidation(gstrCLTUserId, 3, sender.Tag, "", "", "", gstrSecondRef)
                 ' This is cleared so a value left by the region search does not change this
@@ -175,6 +175,7 @@ Partial Public Class frmInward
                         ctxtChecker2.Text = arryaccounts(0).Trim
                     End If
                 End If
+                End Using
             End If
         Catch ex As Exception
             ShowError(ex, Me)
@@ -201,7 +202,7 @@ Partial Public Class frmInward
 
     Private Sub ctxtldregioncode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtldregioncode.KeyDown
         Try
-            Dim objSearchrcd As New frmCommonSearch
+            Using objSearchrcd As New frmCommonSearch
             ' When strldRegionCode is empty, region search and region validation are both turned
             ' off.
             If strldRegionCode = "" Then Exit Sub
@@ -221,6 +222,7 @@ Partial Public Class frmInward
                     ctxtldregioncode.Text = arryaccounts(1).ToString
                 End If
             End If
+            End Using
         Catch ex As Exception
             ShowError(ex, Me)
         End Try
