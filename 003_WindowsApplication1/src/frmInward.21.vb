@@ -95,7 +95,7 @@ Partial Public Class frmInward
         If LeDpScheme.Properties.DataSource Is Nothing Then
             With LeDpScheme
                 .Properties.DataSource = fn_RaiseException(Strsql, Intranet_ExcuteQuery).DefaultView
-                leInDocumentType.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+                .Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                 .Properties.DisplayMember = "DocName"
                 .Properties.ValueMember = "DocName"
             End With
