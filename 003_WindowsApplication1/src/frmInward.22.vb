@@ -67,6 +67,7 @@ Partial Public Class frmInward
         Dim count As Integer = 0
 
         If Me.GrVwOutwardEntry.RowCount.ToString = 0 Then
+            WaitForm.Instance("IsWaiting", Nothing) = False
             Exit Sub
         End If
 
@@ -81,16 +82,17 @@ Partial Public Class frmInward
 
         If count = 0 Then
             XtraMessageBox.Show("Please Select the Branch Name" & vbCrLf & "for Atleast One Reference No..!!")
+            WaitForm.Instance("IsWaiting", Nothing) = False
             Exit Sub
         End If
 
         Dim tmpstr1, tmpfrom1, tmpTo1, tmpFrom3 As String
         tmpstr1 = ""
         tmpfrom1 = ReturnOutWardFrom()
-        ' The hh format is a 12-hour clock, so runs at the same time of day in the morning and the
-        ' evening give the same name. The writer opens with append set to False, so the later file
-        ' replaces the earlier one.
-        tmpTo1 = tmpfrom1 & Format(Now, "yyyy_MM_dd hh_mm_ss") & ".csv"
+        ' The HH format is a 24-hour clock, so runs in the morning and the evening give different
+        ' names. The writer opens with append set to False, so a file with the same name is
+        ' replaced.
+        tmpTo1 = tmpfrom1 & Format(Now, "yyyy_MM_dd HH_mm_ss") & ".csv"
         tmpFrom3 = "OutWard_" & tmpTo1
         ' Create the StreamWriter object. 
         Dim objWriter As New System.IO.StreamWriter(gblAttachmentFilepath & "\" & tmpFrom3, False, System.Text.Encoding.Default)
