@@ -198,7 +198,7 @@ Partial Public Class frmInward
                     ' CDbl needs the DocType column of the selected document type to be numeric
                     ' text. DocType 1 requires a mode 6 record for the code, and without one the
                     ' entry is rejected.
-                    If CDbl(leOutDocumentType.GetColumnValue("DocType").ToString.Trim) = 1 And vTrue3 = "" Then
+                    If leOutDocumentType.GetColumnValue("DocType") IsNot Nothing AndAlso CDbl(leOutDocumentType.GetColumnValue("DocType").ToString.Trim) = 1 And vTrue3 = "" Then
                         XtraMessageBox.Show("Invalid Client Code for FORM ! Please Enter Existing Client Code for FORM or Select other type.", "Warning : " + Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Dim vb = Me.ctxtOutClientCode.Focus()
                         e.Cancel = True
@@ -354,7 +354,7 @@ Partial Public Class frmInward
             ' Tab 3 never browses, and tab 0 falls through with no action.
             If TabMain.SelectedTabPageIndex = 3 Then Exit Sub
             If TabMain.SelectedTabPageIndex <> 0 Then
-                Dim frmBrowse As New FrmCommonBrowse
+                Using frmBrowse As New FrmCommonBrowse
                 ' For mode 9, the row id, the user type, the constant "1" and the INWARD/BROWSE
                 ' parameter fill the first four text slots in this order.
                 Dim vWriteQuery As String = clsMaster.getinwardData(pcVarCompanyId, 9, CStr(_dtrowDetailsIdc), CStr(pcVarUserType), CStr(1), GetParameterValue("INWARD", "BROWSE"), "", "", "", "", "", pcVarMessageTag)
@@ -377,6 +377,7 @@ Partial Public Class frmInward
                 ' Loads the record details on both tab 1 and tab 2, after the tab-specific display
                 ' above.
                 LoadRecordDetails(vRetString)
+                End Using
             End If
         Catch ex As Exception
             HandleException(ex, Me)
