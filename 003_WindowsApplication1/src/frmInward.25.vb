@@ -151,12 +151,16 @@ Partial Public Class frmInward : Inherits DevExpress.XtraEditors.XtraForm : Impl
                     Catch ex As System.Net.Mail.SmtpFailedRecipientException
                         '---Save Entry Fail---
                         StrResult = objmaster.getinwardInsert(MyConnection, 2, Me.ctxtInAcSpecificCode.Text, Me.ctxtInMobileno.Text, StrAcMngRMMailID, StrReply, FinalMailCC, ex.Message, gstrFromLogin)
+                    Finally
+                        msg.Dispose()
+                        MailServer.Dispose()
                     End Try
 
                     ' The insert result is reduced to a number. Anything other than 1 means the
                     ' entry was not confirmed, so the user is told and the method stops.
                     intReturnValue = CInt(objValidate.ReplaceNumeric(StrResult, gstrFromLogin))
                     If intReturnValue <> 1 Then
+                        WaitForm.Instance(StringPool.GetString(1213146), Nothing) = False
                         XtraMessageBox.Show(StringPool.GetString(5142797), StringPool.GetString(1391350) + Me.Text)
                         Exit Sub
                     End If
@@ -209,12 +213,15 @@ Partial Public Class frmInward : Inherits DevExpress.XtraEditors.XtraForm : Impl
                     End Try
 
                     intReturnValue = CInt(objValidate.ReplaceNumeric(StrResult, gstrFromLogin))
+                    If intReturnValue <> 1 Then
+                        WaitForm.Instance(StringPool.GetString(1213146), Nothing) = False
+                        XtraMessageBox.Show(StringPool.GetString(5142797), StringPool.GetString(1391350) + Me.Text)
+                        Exit Sub
+                    End If
 
-                    ' This pass repeats the item calls and logs the outcome against the client
+                    ' This pass logs the outcome against the client
                     ' address. The pass above logged it against StrAcMngRMMailID.
                     Try
-                        CallByName(oMailItem, StringPool.GetString(71280), CallType.Method)
-                        CallByName(oMailItem, StringPool.GetString(1870750), CallType.Method)
                         '---Save Entry Success---
                         StrResult = objmaster.getinwardInsert(MyConnection, 1, Me.ctxtInAcSpecificCode.Text, Me.ctxtInMobileno.Text, Me.ctxtInEmailID.Text, StrReply, FinalMailCC, "", gstrFromLogin)
 
@@ -225,6 +232,7 @@ Partial Public Class frmInward : Inherits DevExpress.XtraEditors.XtraForm : Impl
 
                     intReturnValue = CInt(objValidate.ReplaceNumeric(StrResult, gstrFromLogin))
                     If intReturnValue <> 1 Then
+                        WaitForm.Instance(StringPool.GetString(1213146), Nothing) = False
                         XtraMessageBox.Show(StringPool.GetString(5142797), StringPool.GetString(1391350) + Me.Text)
                         Exit Sub
                     End If
@@ -237,6 +245,7 @@ Partial Public Class frmInward : Inherits DevExpress.XtraEditors.XtraForm : Impl
 
         Catch ex As Exception
             ' Lookup, conversion, address and COM errors all end here.
+            WaitForm.Instance(StringPool.GetString(1213146), Nothing) = False
             CatchExcetionHandler(ex, Me)
         End Try
     End Sub
