@@ -192,7 +192,7 @@ Partial Public Class frmInward
         End If
 
         If IsDBNull(grvwInwardDetails.GetRowCellValue(pintRowHandle, gc_column_ifsccodeinward)) = False Then
-            If e.PrevFocusedColumn.FieldName = gc_column_ifsccodeinward Then
+            If e.PrevFocusedColumn IsNot Nothing AndAlso e.PrevFocusedColumn.FieldName = gc_column_ifsccodeinward Then
                 strQuery = c9f136be7462ccb48c9f19c803485e38a.getCDSLbanklookup(gCDSLSoaped, 4, Trim(grvwInwardDetails.GetRowCellValue(pintRowHandle, gc_column_ifsccodeinward)), gstruser)
                 FrmCommonBrowse.pcBrowFormCap = "ifsclbanklookup"
 
@@ -237,14 +237,16 @@ Partial Public Class frmInward
                     FrmCommonBrowse.pcBrowQuery = strQuery
                     FrmCommonBrowse.mbmultivalue = True
                     Dim dialogres As DialogResult
-                    dialogres = FrmCommonBrowse.ShowDialog(Me)
+                    FrmCommonBrowse.StartPosition = FormStartPosition.Manual
                     FrmCommonBrowse.Location = New Point(100, 200)
+                    dialogres = FrmCommonBrowse.ShowDialog(Me)
 
                     ' An empty return string means nothing was picked, and the cell keeps its
                     ' value.
                     If FrmCommonBrowse.pcBrowRetString <> "" Then
                         grvwInwardDetails.SetRowCellValue(grvwInwardDetails.FocusedRowHandle, gc_column_bankname, FrmCommonBrowse.pcBrowRetStringifsc.ToString.Trim)
                     End If
+                    FrmCommonBrowse.Dispose()
                 End If
             End If
 
