@@ -110,7 +110,7 @@ Partial Public Class frmInward
     ''' EmpDetails is a pipe-terminated list of rejection reasons. The grid is reloaded first, so
     ''' marks from an earlier call are cleared before the listed reasons are marked.
     ''' </summary>
-    Private Sub checkrejectiondetail(ByVal EmpDetails As String, ByVal type As Char)
+    Private Sub checkrejectiondetail(ByVal EmpDetails As String, ByVal type As String)
 
         Try
 
@@ -151,7 +151,7 @@ Partial Public Class frmInward
     ''' <summary>
     ''' Same parsing as checkrejectiondetail, but it marks the read-only rejection grid instead.
     ''' </summary>
-    Private Sub checkdetail(ByVal EmpDetails As String, ByVal type As Char)
+    Private Sub checkdetail(ByVal EmpDetails As String, ByVal type As String)
 
         Try
             getrejectionDocument("REJECTION")
@@ -190,7 +190,7 @@ Partial Public Class frmInward
                 System.GC.Collect()
                 System.GC.SuppressFinalize(Me)
 
-                If (TabMain.SelectedTabPageIndex.ToString = "tbpagglobalsearch") Then
+                If (TabMain.SelectedTabPage.Name = "tbpagglobalsearch") Then
 
                     Exit Sub
                 End If
