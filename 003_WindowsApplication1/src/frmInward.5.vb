@@ -123,6 +123,7 @@ Partial Public Class frmInward
 
                     If ntxtInwardNo.Text.Trim = "" Then
                         Dim DelRes As DialogResult = XtraMessageBox.Show(LN(5132454), LN(1391350) & Text, MessageBoxButtons.OK)
+                        Exit Sub
                     End If
 
                     ' Option Compare Text already makes this comparison case-insensitive.
@@ -182,14 +183,14 @@ Partial Public Class frmInward
 
                     If ModuleIdentifier = 1 Then 'Inward
                         If strDocTypeAction <> LN(135876) Then
-                            If CDbl(leInDocumentType.GetColumnValue(LN(1432713)).ToString.Trim) <> 1 Then
+                            If leInDocumentType.GetColumnValue(LN(1432713)) IsNot Nothing AndAlso CDbl(leInDocumentType.GetColumnValue(LN(1432713)).ToString.Trim) <> 1 Then
                                 Check_ProofFlagFunctionalityInward(False)
                             End If
                         End If
                     End If
 
                     If ModuleIdentifier = 1 Then 'Inward
-                        If CDbl(leInDocumentType.GetColumnValue(LN(1432713)).ToString.Trim) = 1 Then
+                        If leInDocumentType.GetColumnValue(LN(1432713)) IsNot Nothing AndAlso CDbl(leInDocumentType.GetColumnValue(LN(1432713)).ToString.Trim) = 1 Then
                             leInDocumentType.Enabled = False
                             ccboModificationType.Enabled = False
                             lesslmodreqtype.Enabled = False
