@@ -224,9 +224,8 @@ Partial Public Class frmInward
                             Exit Sub
                         End If
                         If Not bPendingMode Then
-                            ' Outside pending mode, the only modification type accepted here is
-                            ' "Capital Structure", in any letter case.
-                            If strModificationType.Trim <> "Capital Structure" Then
+                            ' Outside pending mode, a modification type must be chosen.
+                            If Trim(strModificationType) = "" Then
                                 Dim sMsg As DialogResult = XtraMessageBox.Show("Modificationtype Required", "Inward document")
 
                                 Exit Sub
