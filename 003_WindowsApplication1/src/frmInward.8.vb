@@ -82,7 +82,8 @@ Partial Public Class frmInward
                         End If
                 End Select
 
-            ElseIf e.KeyCode = Keys.P Then
+            ElseIf e.KeyCode = Keys.P AndAlso e.Control Then
+                e.Handled = True
 
                 ' 1 pages the inward navigator and 2 the outward one; any other value ignores the
                 ' key.
@@ -91,7 +92,8 @@ Partial Public Class frmInward
                 ElseIf intIsOpentab = 2 Then
                     DnFillDisplayOut.Buttons.DoClick(DnFillDisplayOut.Buttons.Prev)
                 End If
-            ElseIf e.KeyCode = Keys.N Then
+            ElseIf e.KeyCode = Keys.N AndAlso e.Control Then
+                e.Handled = True
                 If intIsOpentab = 1 Then
                     DnFillDisplayIn.Buttons.DoClick(DnFillDisplayIn.Buttons.Next)
                 ElseIf intIsOpentab = 2 Then
@@ -109,6 +111,7 @@ Partial Public Class frmInward
                 frmQuickSearchobj.SendToBack()
                 frmQuickSearchobj.mcloption = My.Resources.TickNet
                 Dim clsresult As System.Windows.Forms.DialogResult = frmQuickSearchobj.ShowDialog()
+                frmQuickSearchobj.Dispose()
             End If
 
 
