@@ -209,7 +209,7 @@ Partial Public Class frmInward
                 ' Rejected requests skip the account-opening lookup, so neither opening-date label
                 ' is set for them.
                 If lcStatus <> mod_Core.Keys.Reject Then
-                    lcStrSql = objSQl.getInward(mod_Core.c_Inward, 9, ctxtInAcSpecificCode.Text.ToString.Trim, "", "", "", mod_Core.gstrCOConnectionString)
+                    lcStrSql = objSQl.getInward(mod_Core.c_Inward, 9, If(IsDetailSelected, ctxtOutFormcode.Text.ToString.Trim, ctxtInAcSpecificCode.Text.ToString.Trim), "", "", "", mod_Core.gstrCOConnectionString)
                     lcData = mod_Core.ReturnDatatablePB(lcStrSql, mod_Core.gstrCOConnectionString)
                     If lcData.Rows.Count > 0 Then
                         If lcData.Rows(0)("ACOPENDATE").ToString.Trim <> "" Then
