@@ -40,7 +40,6 @@ Partial Public Class frmJVFileExport
         strSQL += ComnFunctions.AddSelectStatement("b.Acc_Code,A.ID, a.CONSTRUCTIONHEADER, A.JVTypeName, a.nameOfConstructn, a.Prop, a.Rate, A.UnitName, A.FromPeriod, A.ToPeriod, A.Amount, a.AmountTre, a.AmounTGST, A.sr, A.CCMCREATEDDATE, A.CCMCREATEDTIME, A.CCMCREATEDBY, A.CCMUPDATEDDATE, A.CCMUPDATEDTIME, A.CCMUPDATEDBY, A.FLAG, A.IP_ADDRESS, A.UNIT")
         strSQL += ComnFunctions.AddClnFromStatement("TBL_JV_BILL_TRN_TEMP" & Session.jvSessionString & " A,TBL_JV_BILL_MST_TEMP" & Session.jvSessionString & " B")
         strSQL += ComnFunctions.AddClnWhereStatement("A.CONSTRUCTIONHEADER=b.billheaderid and a.unit='" & groupCode & "'", "")
-        strSQL += ComnFunctions.AddClnOrderByStatement("TO_CHAR(A.ID) ASC")
 
 
         Dim col2 As String
@@ -111,6 +110,7 @@ Partial Public Class frmJVFileExport
             impadapter = New OleDbDataAdapter(strSQL, imptcon)
             impadapter.Fill(dtimpcon)
         Catch ex As Exception
+            XtraMessageBox.Show(ex.Message)
         End Try
         ' Detaching first lets the cleared columns be rebuilt from the new table.
         GrConJVFileimp.DataSource = Nothing
