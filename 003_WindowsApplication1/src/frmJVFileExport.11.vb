@@ -24,6 +24,7 @@ Partial Public Class frmJVFileExport
     ''' </summary>
     Function ChequeUnclearedJVFileExport()
         Dim strErrMsg As String = Nothing
+        Dim objWriter As System.IO.StreamWriter = Nothing
         Try
             ' The table is rebuilt on every call so rows from an earlier export are not carried
             ' over.
@@ -43,11 +44,11 @@ Partial Public Class frmJVFileExport
             Dim txtdata2 As New StringBuilder()
             Dim delimiter As String = vbTab
             Dim strMainFileName As String = "UnclearedJV_"
-            Dim strFileName As String = strMainFileName + Now.ToString("dd/MM/yyyy") + ".txt"
+            Dim strFileName As String = strMainFileName + Now.ToString("ddMMyyyy") + ".txt"
             Dim strFilePath As String = DownloadFolderPath + "\JVFile\" + strFileName
             ' This overwrites any existing file of that name and writes in the system's default
             ' ANSI code page.
-            Dim objWriter As New System.IO.StreamWriter(strFilePath, False, System.Text.Encoding.Default)
+            objWriter = New System.IO.StreamWriter(strFilePath, False, System.Text.Encoding.Default)
             Dim strSpace As String = ""
             Dim igrn As Integer
             ' iSelCheCnt counts the rows with MISTYPE 1, and export stops when it is zero.
@@ -92,7 +93,7 @@ Partial Public Class frmJVFileExport
             dtev = dtrws.CopyToDataTable
             For i As Integer = 0 To dtev.Rows.Count - 1
                 Dim rw() As DataRow
-                rw = dtcheques.Select("MISTYPE=" & dtev.Rows(i).Item("BANKGUID").ToString.Trim)
+                rw = dtcheques.Select("MISTYPE=1 AND BANKGUID='" & dtev.Rows(i).Item("BANKGUID").ToString.Trim.Replace("'", "''") & "'")
                 If rw.Count > 0 Then
                     For rc As Integer = 0 To rw.Count - 1
                         ' A single row with BDPOSTFLAG 0 aborts the whole export before any
@@ -182,7 +183,7 @@ Partial Public Class frmJVFileExport
                             strVoucherNo = "VS" & lePaymentSeries.Text.Trim.PadRight(5, " ") & dtGrn.Rows(0)("COMPSUPNO").ToString().PadLeft(7, "0").Trim
 
                             txtdtldata.Append(txtdata1.Append(strVoucherNo & delimiter))
-                            txtdata1.Append(DateTime.Today.ToString().Trim.Substring(0, 10) & delimiter)
+                            txtdata1.Append(DateTime.Today.ToShortDateString().Trim & delimiter)
                             txtdata1.Append((.GetRowCellValue(i, "MISVCHNAR")).ToString.Trim & delimiter) 'Narration
                             txtdata1.Append("Y" & delimiter)
                             txtdata1.Append((.GetRowCellValue(i, "MISACCCODE")).ToString.Trim & delimiter)
@@ -204,7 +205,7 @@ Partial Public Class frmJVFileExport
                             txtdata1.Append(delimiter & "")
                             txtdata1.Append(.GetRowCellValue(i, "BKNAME") & delimiter)
                             txtdata1.Append(delimiter & "")
-                            txtdata1.Append(IIf(.GetRowCellValue(i, "MISVCHDC") = "D", "", "I" & delimiter))
+                            txtdata1.Append(IIf(.GetRowCellValue(i, "MISVCHDC") = "D", "", "I") & delimiter)
                             txtdata1.Append(delimiter & "")
                             txtdata1.Append(0 & delimiter)
                             txtdata1.Append(0 & delimiter)
@@ -213,7 +214,7 @@ Partial Public Class frmJVFileExport
                             txtdata1.Append("True" & delimiter)
                             txtdata1.Append(" " & delimiter)
                             txtdata1.Append(12 & delimiter)
-                            txtdata1.Append("Cheque Favouring")
+                            txtdata1.AppendLine("Cheque Favouring")
 
                             ' Values are matched to columns by position, so their order must
                             ' follow the column order declared at the top.
@@ -243,7 +244,7 @@ Partial Public Class frmJVFileExport
                                 ' path.
                                 If FileCompression(DownloadFolderPath, strFileName) = True Then
                                     Dim c As String = "UnclearedExport_"
-                                    strSpace = c + Now.ToString("dd/MM/yyyy")
+                                    strSpace = c + Now.ToString("ddMMyyyy")
                                     strDBFCheck = strSpace + ".txt"
                                     Dim strSavePath As String = GetSaveFileName(strSpace)
                                     ' A cancelled save dialog ends the export with nothing saved.
@@ -270,6 +271,8 @@ Partial Public Class frmJVFileExport
             ' Every failure lands here, including the posting-flag lookup, an empty voucher-number
             ' result, and file errors.
             ProcessCCMSExp(ex, Me)
+        Finally
+            If objWriter IsNot Nothing Then objWriter.Close()
         End Try
     End Function
 
