@@ -17,6 +17,7 @@ Partial Public Class frmJVFileExport
 
     Private Sub SubLoadJVFileimp()
         WaitForm.Instance("BtnCancel", Me) = True
+        Try
 
 
         Dim FmtStrSql As String = ""
@@ -46,8 +47,8 @@ Partial Public Class frmJVFileExport
         FmtStrSql = FmtStrSql & "INNER JOIN TTWCMST ON TTWCMST.BATCHNUM = '" & HidRefNo.Value.ToString.Replace("'", "''") & "' " & Chr(13)
         FmtStrSql = FmtStrSql & "WHERE TCTBACCT.AcFirm = '" & leFirm.EditValue.ToString.Trim.Replace("'", "''") & "' " & Chr(13)
         FmtStrSql = FmtStrSql & "AND 1 = (CASE " & Chr(13)
-        FmtStrSql = FmtStrSql & "WHEN TCTBACCT.AcctCode LIKE '%00' THEN 1 " & Chr(13)
-        FmtStrSql = FmtStrSql & "and TCTBACCT.AcDefault = 'P' " & Chr(13)
+        FmtStrSql = FmtStrSql & "WHEN TCTBACCT.AcctCode LIKE '%00' " & Chr(13)
+        FmtStrSql = FmtStrSql & "and NVL(TCTBACCT.AcDefault, ' ') <> 'P' THEN 0 " & Chr(13)
         FmtStrSql = FmtStrSql & "ELSE 1 " & Chr(13)
         FmtStrSql = FmtStrSql & "END) " & Chr(13)
         FmtStrSql = FmtStrSql & "AND 1 = (CASE " & Chr(13)
@@ -65,7 +66,7 @@ Partial Public Class frmJVFileExport
         FmtStrSql = FmtStrSql & " WHEN NVL((SELECT COMPGROUP FROM TGBCOMP WHERE TGBCOMP.COMPCODE = '" & LEAcctcode.Text.Replace("'", "''") & "' AND TGBCOMP.COMPFIRM = '" & leFirm.EditValue.ToString.Trim.Replace("'", "''") & "'),'') = '02' AND TCTBACCT .ACCTCODE LIKE '%21-0001%' THEN 1 " & Chr(13)
         FmtStrSql = FmtStrSql & " WHEN TCTBACCT.ACCTCODE LIKE '%12-0001%' THEN 3 " & Chr(13)
         FmtStrSql = FmtStrSql & " WHEN TCTBACCT.ACCTCODE LIKE '%18-0005%' THEN 3 " & Chr(13)
-        FmtStrSql = FmtStrSql & " WHEN (case when NVL((SELECT COMPGROUP FROM TGBCOMP WHERE TGBCOMP.COMPCODE = '" & LEAcctcode.Text.Replace("'", "''") & "' AND TGBCOMP.COMPFIRM = '" & leFirm.EditValue.ToString.Trim.Replace("'", "''") & "') , ' ') " & Chr(13)
+        FmtStrSql = FmtStrSql & " WHEN NVL((SELECT COMPGROUP FROM TGBCOMP WHERE TGBCOMP.COMPCODE = '" & LEAcctcode.Text.Replace("'", "''") & "' AND TGBCOMP.COMPFIRM = '" & leFirm.EditValue.ToString.Trim.Replace("'", "''") & "') , ' ') " & Chr(13)
         FmtStrSql = FmtStrSql & " in ('02', '10', '11') AND TCTBACCT .ACCTCODE LIKE '%15-0002%' then 3 " & Chr(13)
         FmtStrSql = FmtStrSql & " when TCTBACCT .ACCTCODE  LIKE '%06-0002%' then 3 " & Chr(13)
         FmtStrSql = FmtStrSql & " when TCTBACCT .ACCTCODE  LIKE '%08-0002%' then 3 " & Chr(13)
@@ -73,7 +74,7 @@ Partial Public Class frmJVFileExport
         FmtStrSql = FmtStrSql & " when NVL((SELECT COMPGROUP FROM TGBCOMP WHERE TGBCOMP.COMPCODE = '" & LEAcctcode.Text.Replace("'", "''") & "' AND TGBCOMP.COMPFIRM = '" & leFirm.EditValue.ToString.Trim.Replace("'", "''") & "'), '') " & Chr(13)
         FmtStrSql = FmtStrSql & " in ('02', '07') and TCTBACCT .ACCTCODE  LIKE '%15-0005%' then 3 " & Chr(13)
         FmtStrSql = FmtStrSql & " ELSE 0 " & Chr(13)
-        FmtStrSql = FmtStrSql & " END "
+        FmtStrSql = FmtStrSql & " END <> 0 "
 
         If modGlobal.gstrSqlEncrypt = "Y" Then
             modGlobal.gstrSqlNonce = CStr(Rnd())
@@ -109,6 +110,8 @@ Partial Public Class frmJVFileExport
             GrVwJVFileimp.BestFitColumns()
             GrVwJVFileimp.Columns("SELECT").ColumnEdit = RepItemJVFileimp
         End If
+        Finally
         WaitForm.Instance("BtnCancel", Nothing) = False
+        End Try
     End Sub
 End Class
