@@ -21,6 +21,7 @@ Partial Public Class frmJVFileExport
     Inherits DevExpress.XtraEditors.XtraForm
 
     Function ChequeBounceJVFileExport() As Object
+        Dim sw As StreamWriter = Nothing
         Try
             Dim dtresult As DataTable
             Dim ErrMsg As String
@@ -52,7 +53,7 @@ Partial Public Class frmJVFileExport
             ' The log is opened with append off, so a second run within the same second overwrites
             ' it.
             FileName = ExcepMessageHead & Now.ToString("ddMMyyyyHHmmss") & ".txt"
-            Dim sw As New StreamWriter(clsCCMGlobalVariables.LogPath & "\" & FileName, False, Encoding.Default)
+            sw = New StreamWriter(clsCCMGlobalVariables.LogPath & "\" & FileName, False, Encoding.Default)
             Dim LocFilename As String
             LocFilename = ""
             isSuccess = 0
@@ -99,7 +100,7 @@ Partial Public Class frmJVFileExport
             For i3 = 0 To dt2.Rows.Count - 1
                 ' Each row this filter returns with Flag 0 stops the whole export and names its
                 ' lan_id, before any record is built.
-                rowarray1 = dt.Select("Firm_Name= " & dt2.Rows(i3)("Firm_Code").ToString.Trim)
+                rowarray1 = dt.Select("Firm_Code = '" & dt2.Rows(i3)("Firm_Code").ToString.Trim.Replace("'", "''") & "'")
                 If rowarray1.Count > 0 Then
                     For i2 = 0 To rowarray1.Count - 1
                         If rowarray1(i2)("Flag") = 0 Then
@@ -119,7 +120,7 @@ Partial Public Class frmJVFileExport
                         ' recorded after that row is added.
                         If Not processedKeys.Contains(GrVwJVFileimp.GetRowCellValue(i1, "Firm_Name").ToString.Trim + "~" + GrVwJVFileimp.GetRowCellValue(i1, "LoginTime").ToString.Trim + "~" + GrVwJVFileimp.GetRowCellValue(i1, "BtchNo").ToString.Trim) Then
                             sql = ""
-                            sql = sql & "SELECT NVLBK.Bank_Acct_No || '~' || NVLBK.Bank_SubAcct_No || '~' || NVLBK.sanction_no || '~' || NVLBK.Conforder_No || '~' || NVLBK.start_Date || '~' || NVLBK.maturityDate || '~' || NVLBK.amount  || '~' || NVLBK.Int_payble || '~'  || NVLBK.sh_cap_amount  || '~' || NVLBK.equity_amount  || '~' FROM NSDL_VALIDATE_LAN_BANK_ACCOUNT NVLBK "
+                            sql = sql & "SELECT NVLBK.Bank_Acct_No, NVLBK.Bank_SubAcct_No, NVLBK.sanction_no, NVLBK.Conforder_No, NVLBK.start_Date, NVLBK.maturityDate, NVLBK.amount, NVLBK.Int_payble, NVLBK.sh_cap_amount, NVLBK.equity_amount FROM NSDL_VALIDATE_LAN_BANK_ACCOUNT NVLBK "
                             ' The lookup filters on the firm chosen in leFirm, not on the row's
                             ' own firm, so every key reads the same active account row. Single
                             ' quotes are doubled so the value stays one SQL literal.
@@ -135,8 +136,7 @@ Partial Public Class frmJVFileExport
                                 Logger.WriteLog(LogCategory.DEBUG, "LSDB Decrypted:" + sql)
                             End If
                             dtresult = objDB.GetDataTable(sql, ora_Accounting, ora_Prefix, ora_Schema(0), ErrMsg, clsCCMGlobalVariables.strDataSource)
-                            ' With no matching row, the account fields are not cleared here. They
-                            ' keep the values from the previous key or the previous run.
+                            ' With no matching row, the account fields are cleared to empty text.
                             If dtresult.Rows.Count > 0 Then
                                 strConfOrderNo = dtresult.Rows(0)("Conforder_No").ToString.Trim
                                 strstdt = dtresult.Rows(0)("start_Date").ToString.Trim
@@ -147,6 +147,15 @@ Partial Public Class frmJVFileExport
                                 strmatdt = dtresult.Rows(0)("maturityDate").ToString.Trim
                                 paybank = dtresult.Rows(0)("Bank_Acct_No").ToString.Trim
 
+                            Else
+                                strConfOrderNo = String.Empty
+                                strstdt = String.Empty
+                                strEQ_Amt = String.Empty
+                                strSh_Cap_Amt = String.Empty
+                                strInt_paybleAMT = String.Empty
+                                strPrice = String.Empty
+                                strmatdt = String.Empty
+                                paybank = String.Empty
                             End If
                             Call GenerateJVnumber()
                             ' A non-zero OldProv gives a pair of records: a credit of OldProv to
@@ -157,10 +166,8 @@ Partial Public Class frmJVFileExport
                                 ' fields, each ended by CR LF, with one more CR LF after the last
                                 ' field. All six record blocks must keep this count and order.
                                 Sysdtl.Append(sb.Append(strcurrency & StrConcatenate))
-                                ' This takes the first 10 characters of the culture's full
-                                ' date-time text. Only a date format exactly 10 characters long
-                                ' gives a bare date; a shorter one carries part of the time.
-                                sb.Append(Date.Today.ToString.Trim.Substring(0, 10) & StrConcatenate)
+                                ' This takes the culture's short date, without any time text.
+                                sb.Append(Date.Today.ToShortDateString.Trim & StrConcatenate)
                                 sb.Append("1" & StrConcatenate)
                                 sb.Append(0 & StrConcatenate)
                                 sb.Append(" " & StrConcatenate)
@@ -182,7 +189,7 @@ Partial Public Class frmJVFileExport
                                 sb.Append(vbCrLf)
 
                                 Sysdtl.Append(sb.Append(strcurrency & StrConcatenate))
-                                sb.Append(Date.Today.ToString.Trim.Substring(0, 10) & StrConcatenate)
+                                sb.Append(Date.Today.ToShortDateString.Trim & StrConcatenate)
                                 sb.Append("1" & StrConcatenate)
                                 sb.Append(0 & StrConcatenate)
                                 sb.Append(" " & StrConcatenate)
@@ -208,7 +215,7 @@ Partial Public Class frmJVFileExport
                             ' written because the writing loop is never reached.
                             If CDbl(.GetRowCellValue(i1, "TotDisbursal").ToString.Trim) <> 0 Then
                                 Sysdtl.Append(sb.Append(strcurrency & StrConcatenate))
-                                sb.Append(Date.Today.ToString.Trim.Substring(0, 10) & StrConcatenate)
+                                sb.Append(Date.Today.ToShortDateString.Trim & StrConcatenate)
                                 sb.Append("1" & StrConcatenate)
                                 sb.Append(0 & StrConcatenate)
                                 sb.Append(" " & StrConcatenate)
@@ -234,7 +241,7 @@ Partial Public Class frmJVFileExport
                             End If
                             If CDbl(.GetRowCellValue(i1, "Interest").ToString.Trim) <> 0 Then
                                 Sysdtl.Append(sb.Append(strcurrency & StrConcatenate))
-                                sb.Append(Date.Today.ToString.Trim.Substring(0, 10) & StrConcatenate)
+                                sb.Append(Date.Today.ToShortDateString.Trim & StrConcatenate)
                                 sb.Append("1" & StrConcatenate)
                                 sb.Append(0 & StrConcatenate)
                                 sb.Append(" " & StrConcatenate)
@@ -257,7 +264,7 @@ Partial Public Class frmJVFileExport
                             End If
                             If CDbl(.GetRowCellValue(i1, "SecDeposit").ToString.Trim) <> 0 Then
                                 Sysdtl.Append(sb.Append(strcurrency & StrConcatenate))
-                                sb.Append(Date.Today.ToString.Trim.Substring(0, 10) & StrConcatenate)
+                                sb.Append(Date.Today.ToShortDateString.Trim & StrConcatenate)
                                 sb.Append("1" & StrConcatenate)
                                 sb.Append(0 & StrConcatenate)
                                 sb.Append(" " & StrConcatenate)
@@ -280,7 +287,7 @@ Partial Public Class frmJVFileExport
                             End If
                             If CDbl(.GetRowCellValue(i1, "EQIssue").ToString.Trim) <> 0 Then
                                 Sysdtl.Append(sb.Append(strcurrency & StrConcatenate))
-                                sb.Append(Date.Today.ToString.Trim.Substring(0, 10) & StrConcatenate)
+                                sb.Append(Date.Today.ToShortDateString.Trim & StrConcatenate)
                                 sb.Append("1" & StrConcatenate)
                                 sb.Append(0 & StrConcatenate)
                                 sb.Append(" " & StrConcatenate)
@@ -316,7 +323,8 @@ Partial Public Class frmJVFileExport
                 With GrVwJVFileimp
                     Dim non_available As Integer = GrVwJVFileimp.FocusedRowHandle
                     ' Because of Exit For, only the first flagged row enters this branch. The
-                    ' whole of sb is written once, and the log writer is closed only here.
+                    ' whole of sb is written once, and the log writer is closed here before the
+                    ' file check.
                     For i = 0 To GrVwJVFileimp.RowCount - 1
                         If GrVwJVFileimp.GetRowCellValue(i, "Flag") = 1 Then
                             strsactionNo = ""
@@ -336,13 +344,13 @@ Partial Public Class frmJVFileExport
                                 Exit Function
                             End If
                             strJVFilePath = ExportPath
-                            Dim ExportMessage As String = Messages.impExceptionfilemsg & LocFilename & Messages.lanPosFileName2 & ExportPath
-                            Dim ExportResult As DialogResult = XtraMessageBox.Show(Me, ExportMessage, "CCM - " & Me.Text)
                             ' The function returns False only when this write fails. Success and
                             ' every earlier exit return Nothing.
                             If Not WriteJVExportFile(strJVFilePath, sb.ToString()) Then
                                 Return False
                             End If
+                            Dim ExportMessage As String = Messages.impExceptionfilemsg & LocFilename & Messages.lanPosFileName2 & ExportPath
+                            Dim ExportResult As DialogResult = XtraMessageBox.Show(Me, ExportMessage, "CCM - " & Me.Text)
                             Exit For
                         End If
                     Next
@@ -351,6 +359,10 @@ Partial Public Class frmJVFileExport
         Catch ex As Exception
             ' Any exception ends the export here, and the function then returns Nothing.
             CommonFrms.WriteExceptionLog(ex, Me)
+        Finally
+            If sw IsNot Nothing Then
+                sw.Close()
+            End If
         End Try
     End Function
 
