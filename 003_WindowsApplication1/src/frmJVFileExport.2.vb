@@ -12,6 +12,7 @@ Partial Class frmJVFileExport
     Public Function JVFileExport()
         Dim narrationtext As String
         Dim errmsg As String
+        Dim file As System.IO.StreamWriter = Nothing
         Try
 
             ' tbldt is rebuilt on every call, so it only ever holds the rows of the current
@@ -37,7 +38,7 @@ Partial Class frmJVFileExport
             ' The export file is created, or truncated because append is False, before any check
             ' runs. It uses the ANSI code page. An early exit therefore still leaves an empty file
             ' named Tally_yyyyMMdd_JV.xml in the shared folder.
-            Dim file As New System.IO.StreamWriter(gFLOSharedPath & "\" & tmpfilename, False, System.Text.Encoding.Default)
+            file = New System.IO.StreamWriter(gFLOSharedPath & "\" & tmpfilename, False, System.Text.Encoding.Default)
             Dim filepath As String = ""
             ' Reset so the count reflects only this call's selection.
             transactionselected = 0
@@ -146,7 +147,7 @@ Partial Class frmJVFileExport
                                     tmpsqll = CCMService.Common.CommonCryptoEngine.EncryptSql(tmpsqll, "<SQL_ENCRYPTION_KEY>")
                                     CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Query, "Query " & tmpsqll)
                                 End If
-                                mydt = GetDataTable(tmpsqll, CCMNewConStr, commandTimeout, gDataSources(0), errmsg, tmpsqll)
+                                mydt = GetDataTable(tmpsqll, CCMNewConStr, commandTimeout, gDataSources(0), errmsg, planguage)
                                 ' When no PACKAGE row matches, these fields keep the values from
                                 ' an earlier row or an earlier call, and the credit lines below
                                 ' use them unchanged.
@@ -195,12 +196,12 @@ Partial Class frmJVFileExport
                                     ' the third header, so it grows roughly with the square of the
                                     ' block count.
                                     strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                    ' DateTime.ToString uses the current culture's date and time
-                                    ' pattern, and only the first ten characters are kept. With a
+                                    ' ToShortDateString uses the current culture's short date
+                                    ' pattern, so only the date is kept. With a
                                     ' day-first, zero-padded pattern that is exactly the date. A
-                                    ' shorter pattern such as M/d/yyyy leaves room for part of the
-                                    ' time to be included.
-                                    strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                    ' shorter pattern such as M/d/yyyy gives a shorter date with no
+                                    ' time.
+                                    strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                     strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                     strvalue.Append(0 & linestart)
                                     strvalue.Append("Regular" & linestart)
@@ -248,7 +249,7 @@ Partial Class frmJVFileExport
                                     ' those, an empty cell throws instead of counting as zero.
                                     If GrVwJVFileimp.GetRowCellValue(i, "Princ Amt") <> 0 Then
                                         strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                        strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                        strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                         strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                         strvalue.Append(0 & linestart)
                                         strvalue.Append("Regular" & linestart)
@@ -273,7 +274,7 @@ Partial Class frmJVFileExport
                                     ' Princ Amt and Int Amt set gives two credit blocks.
                                     If CDbl(GrVwJVFileimp.GetRowCellValue(i, "Int Amt").ToString.Trim) <> 0 Then
                                         strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                        strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                        strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                         strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                         strvalue.Append(0 & linestart)
                                         strvalue.Append("Regular" & linestart)
@@ -298,7 +299,7 @@ Partial Class frmJVFileExport
                                     End If
                                     If CDbl(GrVwJVFileimp.GetRowCellValue(i, "Penal Int").ToString.Trim) <> 0 Then
                                         strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                        strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                        strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                         strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                         strvalue.Append(0 & linestart)
                                         strvalue.Append("Regular" & linestart)
@@ -326,7 +327,7 @@ Partial Class frmJVFileExport
                                     End If
                                     If CDbl(GrVwJVFileimp.GetRowCellValue(i, "Six Month").ToString.Trim) <> 0 Then
                                         strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                        strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                        strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                         strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                         strvalue.Append(0 & linestart)
                                         strvalue.Append("Regular" & linestart)
@@ -349,7 +350,7 @@ Partial Class frmJVFileExport
                                     End If
                                     If CDbl(GrVwJVFileimp.GetRowCellValue(i, "ODC Charges").ToString.Trim) <> 0 Then
                                         strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                        strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                        strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                         strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                         strvalue.Append(0 & linestart)
                                         strvalue.Append("Regular" & linestart)
@@ -373,7 +374,7 @@ Partial Class frmJVFileExport
                                 ElseIf GrVwJVFileimp.GetRowCellValue(i, "L & O Code") = "INT" Then
                                     If GrVwJVFileimp.GetRowCellValue(i, "Princ Amt") <> 0 Then
                                         strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                        strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                        strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                         strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                         strvalue.Append(0 & linestart)
                                         strvalue.Append("Regular" & linestart)
@@ -396,7 +397,7 @@ Partial Class frmJVFileExport
                                     End If
                                     If CDbl(GrVwJVFileimp.GetRowCellValue(i, "Int Amt").ToString.Trim) <> 0 Then
                                         strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                        strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                        strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                         strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                         strvalue.Append(0 & linestart)
                                         strvalue.Append("Regular" & linestart)
@@ -419,7 +420,7 @@ Partial Class frmJVFileExport
                                     End If
                                     If CDbl(GrVwJVFileimp.GetRowCellValue(i, "Penal Int").ToString.Trim) <> 0 Then
                                         strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                        strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                        strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                         strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                         strvalue.Append(0 & linestart)
                                         strvalue.Append("Regular" & linestart)
@@ -442,7 +443,7 @@ Partial Class frmJVFileExport
                                     End If
                                     If CDbl(GrVwJVFileimp.GetRowCellValue(i, "Six Month").ToString.Trim) <> 0 Then
                                         strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                        strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                        strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                         strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                         strvalue.Append(0 & linestart)
                                         strvalue.Append("Regular" & linestart)
@@ -465,7 +466,7 @@ Partial Class frmJVFileExport
                                     End If
                                     If CDbl(GrVwJVFileimp.GetRowCellValue(i, "ODC Charges").ToString.Trim) <> 0 Then
                                         strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                        strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                        strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                         strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                         strvalue.Append(0 & linestart)
                                         strvalue.Append("Regular" & linestart)
@@ -491,7 +492,7 @@ Partial Class frmJVFileExport
                                     ' ctxtStampDuty, with no per-component split and no zero
                                     ' check.
                                     strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                    strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                    strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                     strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                     strvalue.Append(0 & linestart)
                                     strvalue.Append("Regular" & linestart)
@@ -515,7 +516,7 @@ Partial Class frmJVFileExport
                                     ' ODN credits the ledger typed in ctxtValuePac. Its marker
                                     ' line uses Scheme Name instead of Effective Date.
                                     strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                    strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                    strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                     strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                     strvalue.Append(0 & linestart)
                                     strvalue.Append("Regular" & linestart)
@@ -539,7 +540,7 @@ Partial Class frmJVFileExport
                                     ' PAC credits the ledger typed in ctxtProxyStampDuty. Like
                                     ' ODN, its marker line uses Scheme Name.
                                     strvalue2.Append(strvalue.Append(headerstart + linestart))
-                                    strvalue.Append(DateTime.Today.ToString.Trim.Substring(0, 10) & linestart)
+                                    strvalue.Append(DateTime.Today.ToShortDateString.Trim & linestart)
                                     strvalue.Append("<VchType>Journal</VchType>" & linestart)
                                     strvalue.Append(0 & linestart)
                                     strvalue.Append("Regular" & linestart)
@@ -580,14 +581,15 @@ Partial Class frmJVFileExport
                             ' after every block for all rows has been built.
                             If GrVwJVFileimp.GetRowCellValue(i, "L & O Code").ToString.Trim = "PAC" Then
                                 End1 = ""
+                                file.Write(strvalue.ToString)
                                 file.WriteLine("</ENVELOPE>")
                                 file.Close()
                                 ' A failed upload stops here, after the file has already been
                                 ' closed.
                                 If Not FTPFile(gFLOSharedPath, tmpfilename) Then Exit Function
-                                ' Now is read again here. This name matches tmpfilename only while
-                                ' the date is the same as when the file was opened.
-                                filepath = "Tally_" + Now.ToString("yyyyMMdd")
+                                ' The name is taken from tmpfilename, so it matches the file
+                                ' that was opened.
+                                filepath = tmpfilename.Replace("_JV.xml", "")
                                 ToFilename = filepath + "_JV.xml"
                                 ' A missing authentication ID stops before the message box and the
                                 ' mail.
@@ -614,6 +616,8 @@ Partial Class frmJVFileExport
         Catch ex As Exception
             ' Logging here replaces any error message, so the caller sees only the Nothing return.
             ErrorToLog(ex, Me)
+        Finally
+            If file IsNot Nothing Then file.Close()
         End Try
     End Function
 
