@@ -16,7 +16,7 @@ Partial Public Class frmJVFileExport
     Private Function OpenFileDialog(filename As String) As String
         OpenFileDialog = Nothing
 
-        Dim saveDialog As New SaveFileDialog
+        Using saveDialog As New SaveFileDialog
         saveDialog.Filter = "Xlsx files (*.xlsx)|*.xlsx|All files (*.*)|*.*"
         saveDialog.FileName = filename & ".xlsx"
 
@@ -25,6 +25,7 @@ Partial Public Class frmJVFileExport
         Else
             Exit Function
         End If
+        End Using
 
 
     End Function
@@ -178,6 +179,12 @@ Partial Public Class frmJVFileExport
                 ' Columns 0 to 3 follow the SELECT order: server, user, password, port. A port
                 ' that does not parse as an integer throws and ends the export.
                 Dim boolMath = JVFtp_Transfer(clocalfilepath, DTAccDetails.Rows(0).Item(0).ToString().Trim(), DTAccDetails.Rows(0).Item(1).ToString.Trim(), DTAccDetails.Rows(0).Item(2).ToString.Trim(), CType(DTAccDetails.Rows(0).Item(3).ToString.Trim(), Integer))
+
+                If Not boolMath Then
+                    XtraMessageBox.Show("File upload failed.", "User Access to" + Me.Text, MessageBoxButtons.OK)
+                    boolJVinccm = False
+                    Exit Sub
+                End If
 
                 ' Option Compare Text makes these comparisons case-insensitive.
                 If cmbJVexporttype.Text = "Inbound" Or cmbJVexporttype.Text = "Inbound With Receipt" Or cmbJVexporttype.Text = "PPV" Then
