@@ -33,7 +33,6 @@ Partial Public Class frmJVFileExport
         sqlrejectquery = clsScript.Bill_Reject_JV_New
         sqlrejectquery = sqlrejectquery & clsScript.Bill_Reject_JV_New_where
 
-        sqlrejectquery = sqlrejectquery & clsScript.Bill_Reject_JV_New_where
         If clsVariables.EncryptionMode = clsMessages.EncKey Then
             clsVariables.CryptoKey = CStr(Rnd())
             sqlrejectquery = sqlrejectquery & "#" & clsVariables.CryptoKey
@@ -135,7 +134,7 @@ Partial Public Class frmJVFileExport
                         sqlrejectquery = CommonCryptoEngine.EncryptSql(sqlrejectquery, strInsertKey)
                         Logger.WriteLog(LogCategory.Debug, "CryptoKey sqlrejectquery: " & sqlrejectquery)
                     End If
-                    total_rows = clsScriptExecute.Script_Exist(sqlrejectquery, Nothing)
+                    total_rows = clsScriptExecute.Script_Exist(sqlrejectquery, clsVariables.EncryptionMode)
                 Next
             ElseIf cmbJVexporttype.Text = "" Then
                 sqlrejectquery = ""
