@@ -15,6 +15,9 @@ Partial Public Class frmJVFileExport
     ''' then rebinds the grid to the result.
     ''' </summary>
     Public Sub ShowDetails()
+        If leYearmonth.EditValue Is Nothing Then
+            Return
+        End If
         WaitForm.Instance("Loading Details, please wait...", Me) = True
         Dim sSQL As String = ""
         Dim sdInvoice As String = ""
@@ -131,7 +134,7 @@ Partial Public Class frmJVFileExport
 
         ' Every non-aggregated select column has to appear here; adding a plain column to the
         ' select list also means adding it to this list.
-        sSQL = sSQL & " group by  to_number(gbl.GlobalLinkid), gbl.babynumber,gbl.Claimnumber,gbl.ARMSOrderNumber, gbl.DepartmentID, gbl.OriginalGlobaLID,gbl.ACN_Code,gbl.ACN_Name,gbl.departmentid,fsdit.cclasscodes3,fsdit.cdesc6,gbl.FSAService,gbl.FSService, gbl.vendorinvoicedate "
+        sSQL = sSQL & " group by  to_number(gbl.GlobalLinkid), gbl.babynumber,gbl.Claimnumber,gbl.ARMSOrderNumber, gbl.DepartmentID, gbl.OriginalGlobaLID,gbl.ACN_Code,gbl.ACN_Name,gbl.departmentid,fsdit.cclasscodes2,fsdit.cclasscodes3,fsdit.cdesc6,gbl.FSAService,gbl.FSService, gbl.vendorinvoicedate "
 
 
         ' UNION matches columns by position and drops rows that are identical in both halves, so
@@ -212,7 +215,7 @@ Partial Public Class frmJVFileExport
 
         sSQL = sSQL & sdInvoice
 
-        sSQL = sSQL & " group by  to_number(gbl.GlobalLinkid), gbl.babynumber,gbl.Claimnumber,gbl.ARMSOrderNumber, gbl.DepartmentID, gbl.OriginalGlobaLID,gbl.ACN_Code,gbl.ACN_Name,gbl.departmentid,fsdit.cclasscodes3,fsdit.cdesc6,gbl.FSAService,gbl.FSService,gbl.vendorinvoicedate "
+        sSQL = sSQL & " group by  to_number(gbl.GlobalLinkid), gbl.babynumber,gbl.Claimnumber,gbl.ARMSOrderNumber, gbl.DepartmentID, gbl.OriginalGlobaLID,gbl.ACN_Code,gbl.ACN_Name,gbl.departmentid,fsdit.cclasscodes2,fsdit.cclasscodes3,fsdit.cdesc6,gbl.FSAService,gbl.FSService,gbl.vendorinvoicedate "
 
         '''''''''''''''''''''End of SQL Query From Table and View'''''''''''''''''''''
         Dim dtInvoices As DataTable
