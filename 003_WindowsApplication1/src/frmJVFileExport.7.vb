@@ -76,7 +76,7 @@ Partial Public Class frmJVFileExport
             .Properties.DisplayMember = "Jv_seriescode"
             .Properties.ValueMember = "Jv_seriescode"
             .Properties.ShowPopupShadow = False
-            .SelectedText = 0
+            .ItemIndex = 0
         End With
     End Sub
 
@@ -184,7 +184,12 @@ Partial Public Class frmJVFileExport
     Private Sub leJVSeries_Validating(sender As Object, e As CancelEventArgs) Handles leJVSeries.Validating
         ' The trimmed series code is stored in a public field each time the series edit is
         ' validated.
-        tcjvSeriescode = leJVSeries.GetSelectedDataRow()("Jv_seriescode").ToString.Trim
+        Dim objSeriesRow As Object = leJVSeries.GetSelectedDataRow()
+        If objSeriesRow Is Nothing Then
+            tcjvSeriescode = ""
+        Else
+            tcjvSeriescode = objSeriesRow("Jv_seriescode").ToString.Trim
+        End If
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs)
