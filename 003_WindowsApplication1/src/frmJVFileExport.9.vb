@@ -15,6 +15,7 @@ Partial Public Class frmJVFileExport
     ''' </summary>
     Function BankRecoJVFileExport() As Object
         Dim strOutput As String
+        Dim streamWriter2 As StreamWriter = Nothing
         Try
 
             ' The table is rebuilt on every call, so rows from a previous export are dropped.
@@ -40,7 +41,7 @@ Partial Public Class frmJVFileExport
             Dim Filename = Paths + Now.ToString("MMddyyyy") + ".txt"
             ' Append is False, so a second run on the same day overwrites the file.
             ' Encoding.Default is the system ANSI code page.
-            Dim streamWriter2 As New StreamWriter(file_loc + "\" + Filename, False, System.Text.Encoding.Default)
+            streamWriter2 = New StreamWriter(file_loc + "\" + Path.GetFileName(Filename), False, System.Text.Encoding.Default)
             Dim file_location As String = ""
             SelectedRowCount = 0
 
@@ -132,8 +133,7 @@ Partial Public Class frmJVFileExport
                                 End If
 
                                 dtList = ObjFun.GetDataTable(Lst, paramsString, achead, paramsArray(0), strOutput, AddbillParams2)
-                                ' With no row, these codes keep whatever values they held from an
-                                ' earlier row or call.
+                                ' With no row, this grid row is skipped.
                                 If dtList.Rows.Count > 0 Then
                                     cl_code = dtList.Rows(0)("cl_code").ToString().Trim()
                                     Compn_code = dtList.Rows(0)("compn_code").ToString().Trim()
@@ -142,6 +142,8 @@ Partial Public Class frmJVFileExport
                                     Div_code = dtList.Rows(0)("div_code").ToString().Trim()
                                     Dept_code = dtList.Rows(0)("dept_code").ToString().Trim()
                                     Proj_code = dtList.Rows(0)("Proj_code").ToString().Trim()
+                                Else
+                                    Continue For
                                 End If
 
                                 Dim j As Integer = 0
@@ -164,9 +166,10 @@ Partial Public Class frmJVFileExport
                                 End If
 
                                 dtList = ObjFun.GetDataTable(Lst, paramsString, achead, paramsArray(0), strOutput, AddbillParams2)
-                                ' Likewise vamount is left unchanged when nothing matches. CDbl
+                                ' Likewise the row is skipped when nothing matches. CDbl
                                 ' throws on a DBNull amount.
-                                If dtList.Rows.Count > 0 Then vamount = CDbl(dtList.Rows(0)("VocherAmount"))
+                                If dtList.Rows.Count = 0 Then Continue For
+                                vamount = CDbl(dtList.Rows(0)("VocherAmount"))
                                 Lst = ""
 
                                 ' NVL turns a null counter into 0, but Rows(0) below still needs
@@ -196,10 +199,8 @@ Partial Public Class frmJVFileExport
                                 ' added. Each record therefore starts right after the closing "N"
                                 ' of the previous one.
                                 sheet1.Append(export.Append(vocherseries + dttm))
-                                ' ToString() follows the current culture. The first ten characters
-                                ' are the date alone only when the short date is exactly ten long,
-                                ' as with dd/MM/yyyy.
-                                export.Append(Date.Today.ToString().Trim().Substring(0, 10) + dttm)
+                                ' The short date follows the current culture, as with dd/MM/yyyy.
+                                export.Append(Date.Today.ToShortDateString().Trim() + dttm)
                                 export.Append("BOTH" + dttm)
                                 export.Append(CStr(0) + dttm)
                                 export.Append("83" + dttm)
@@ -221,7 +222,7 @@ Partial Public Class frmJVFileExport
                                 export.Append("N")
 
                                 sheet1.Append(export.Append(vocherseries + dttm))
-                                export.Append(Date.Today.ToString().Trim().Substring(0, 10) + dttm)
+                                export.Append(Date.Today.ToShortDateString().Trim() + dttm)
                                 export.Append("BOTH" + dttm)
                                 export.Append(CStr(0) + dttm)
                                 export.Append("83" + dttm)
@@ -259,7 +260,7 @@ Partial Public Class frmJVFileExport
             Dim focusRow As Integer = GrVwJVFileimp.FocusedRowHandle
             ' Only the first selected JUVN row reaches the body, because of the Exit For. The file
             ' is then written, uploaded and batched once per run, however many rows are selected.
-            ' With no such row the file is never closed or uploaded.
+            ' With no such row the file is never uploaded.
             For i = 0 To GrVwJVFileimp.RowCount - 1
                 If GrVwJVFileimp.GetRowCellValue(i, "ISSelect") = 1 Then
                     Select Case GrVwJVFileimp.GetRowCellValue(i, "Vtyp_Code").ToString().Trim()
@@ -271,7 +272,7 @@ Partial Public Class frmJVFileExport
                             ' file.
                             streamWriter2.WriteLine("JV File Export")
                             streamWriter2.Close()
-                            If Not FileDownload(file_loc, Filename) Then
+                            If Not FileDownload(file_loc, Path.GetFileName(Filename)) Then
                                 Exit Function
                             End If
 
@@ -308,6 +309,8 @@ Partial Public Class frmJVFileExport
         Catch ex As Exception
             ' Any exception is logged here and not rethrown, and the function returns Nothing.
             CCMLogException(ex, Me)
+        Finally
+            If streamWriter2 IsNot Nothing Then streamWriter2.Dispose()
         End Try
 
     End Function
