@@ -14,6 +14,7 @@ Public Class frmKsBrokReport
     Dim objclsClientReports As New TORVEDOR.clsClientReports
     Public ds As New DataSet
     Dim dt As New DataTable
+    Private ReadOnly mPdfLock As New Object
 #End Region
 
 
@@ -102,6 +103,7 @@ Public Class frmKsBrokReport
             Next
             WaitForm.Instance.IsSplashFormVisible = False
         Catch ex As Exception
+            WaitForm.Instance.IsSplashFormVisible = False
             LDException.ExceptionMsg(ex, Nothing)
         End Try
     End Sub
@@ -115,6 +117,7 @@ Public Class frmKsBrokReport
     End Function
 
     Private Sub PrintReports()
+        Dim textfile As StreamWriter = Nothing
         Try
             Dim strFirm As String = ""
             Dim strFDt As String = ""
@@ -138,14 +141,14 @@ Public Class frmKsBrokReport
                 .Cmdlg.CheckPathExists = True
                 result = .Cmdlg.ShowDialog()
             End With
-            If frmMenu.Cmdlg.FileName = "" Then
+            If result <> DialogResult.OK OrElse frmMenu.Cmdlg.FileName = "" Then
                 Exit Sub
             End If
             strFilePath = frmMenu.Cmdlg.FileName
             ' The writer opens in append mode, so an existing file is deleted first to start it
             ' empty.
             If File.Exists(strFilePath) Then File.Delete(strFilePath)
-            Dim textfile As New StreamWriter(strFilePath, True)
+            textfile = New StreamWriter(strFilePath, True)
             strCFileName = Path.GetDirectoryName(strFilePath)
             ' PDF and index paths are built by concatenation, so the folder must end with a
             ' separator. A drive root such as "C:\" already does.
@@ -194,7 +197,9 @@ Public Class frmKsBrokReport
                                                                 ' Each PDF is named by the client PAN in the folder
                                                                 ' of the chosen text file. Rows with the same PAN
                                                                 ' write to the same file.
-                                                                obj.ExportToPdf(strCFileName + clntPan + ".pdf", obj.ExportOptions.Pdf)
+                                                                SyncLock mPdfLock
+                                                                    obj.ExportToPdf(strCFileName + clntPan + ".pdf", obj.ExportOptions.Pdf)
+                                                                End SyncLock
                                                             End If
                                                             Me.mBlnEntried = False
                                                         End Sub, i))
@@ -229,6 +234,8 @@ Public Class frmKsBrokReport
             End If
         Catch ex As Exception
             LDException.ExceptionMsg(ex, Nothing)
+        Finally
+            If textfile IsNot Nothing Then textfile.Close()
         End Try
     End Sub
     Private Sub PrintClientDet(ByVal objrpt As DevExpress.XtraReports.UI.XtraReport, ByVal strrptname As Int32)
