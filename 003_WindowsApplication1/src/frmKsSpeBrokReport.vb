@@ -149,6 +149,7 @@ Public Class frmKsSpeBrokReport
             ' Only the mode 1 result is checked. When it is Nothing, the grid keeps its previous
             ' data source and ds holds only the mode 0 table.
             If MyDtTable1 Is Nothing Then
+                WaitForm.Instance("loading") = False
                 ShowMessageBox("Please Ensure Data Table is not empty... ", "Attention", MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
                 Return
             End If
@@ -194,6 +195,7 @@ Public Class frmKsSpeBrokReport
 
     End Function
     Private Sub PrintPreview()
+        Dim sw As StreamWriter = Nothing
 
         Try
             Dim SelectedFirmCode As String = ""
@@ -203,9 +205,8 @@ Public Class frmKsSpeBrokReport
             Dim strCurrDate As String = String.Empty
             Dim FilePath As String
             Dim Fin_Path As String
-            Dim sw As StreamWriter
 
-            strCurrDate = "Ks_Special_Brokerage_" & Now.ToString("yyyyMMddHHMMss") & ".csv"
+            strCurrDate = "Ks_Special_Brokerage_" & Now.ToString("yyyyMMddHHmmss") & ".csv"
 
             Fin_Path = ""
             With My.Forms.frmMenu
@@ -215,6 +216,7 @@ Public Class frmKsSpeBrokReport
                 .Cmdlg.CheckFileExists = False
                 .Cmdlg.CheckPathExists = True
                 Dim res As System.Windows.Forms.DialogResult = .Cmdlg.ShowDialog()
+                If res <> System.Windows.Forms.DialogResult.OK Then Return
 
             End With
 
@@ -232,10 +234,9 @@ Public Class frmKsSpeBrokReport
 
             sw = New StreamWriter(Fin_Path, True)
 
-            ' The folder is found by cutting the length of the suggested file name off the chosen
-            ' path. It is the real directory, with its trailing separator, only when the chosen
-            ' file name has that same length.
-            FilePath = Mid(Fin_Path, 1, Len(Fin_Path) - Len(strCurrDate))
+            ' The folder is found by cutting the length of the chosen file name off the chosen
+            ' path, which leaves the real directory with its trailing separator.
+            FilePath = Mid(Fin_Path, 1, Len(Fin_Path) - Len(Path.GetFileName(Fin_Path)))
 
             WaitForm.Instance("loading") = True
             WaitForm.Instance.SetLoadingMsg = "Report is generating.."
@@ -288,11 +289,11 @@ Public Class frmKsSpeBrokReport
                                                                      PrintReport(rptFrmKsSpeBrokReport, 1)
                                                                  End If
                                                                  If Not m_PrintAll Then
-                                                                     ' The PDF name depends only on ClientName, so two
-                                                                     ' clients with the same name map to the same file.
+                                                                     ' The PDF name joins ClientName and ClientCode, so
+                                                                     ' each client maps to its own file.
                                                                      ' The CSV row below builds the same path and must
                                                                      ' stay in step with this name.
-                                                                     rptFrmKsSpeBrokReport.ExportToPdf(FilePath & strClientName & "_KS_Special_Brokerage.Pdf", rptFrmKsSpeBrokReport.ExportOptions.Pdf)
+                                                                     rptFrmKsSpeBrokReport.ExportToPdf(FilePath & strClientName & "_" & strClient & "_KS_Special_Brokerage.Pdf", rptFrmKsSpeBrokReport.ExportOptions.Pdf)
                                                                  End If
 
                                                                  m_PrintAll = False
@@ -330,7 +331,7 @@ Public Class frmKsSpeBrokReport
                     ' One quoted CSV line per loaded row, with no header line. It is written
                     ' whether or not that client's PDF was produced.
                     newString = """" & FirmCodeField & """,""" & TransDate & """,""" & strClientName & """,""" & risk & """,""" &
-                        Now.ToString("dd MMM yyyy") & """,""" & FilePath & strClientName & "_KS_Special_Brokerage.Pdf"",""" &
+                        Now.ToString("dd MMM yyyy") & """,""" & FilePath & strClientName & "_" & strClient & "_KS_Special_Brokerage.Pdf"",""" &
                         contact & """,""" & remisiere & """,""" & conductrene & """,""" & Email & """"
 
                     sw.WriteLine(newString)
@@ -349,6 +350,7 @@ Public Class frmKsSpeBrokReport
             End If
 
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             Logger.WriteLog(LogCategory.General, "From: " + ex.Message + ex.StackTrace)
             HandleException(ex, Nothing)
 
@@ -390,7 +392,7 @@ Public Class frmKsSpeBrokReport
                     filereader.Close()
 
                     Dim strLogo As String = gSAppPath + "LOGO.BMP"
-                    rptReport.Watermark.RestoreFromXml(gSAppPath + "LOGO.BMP")
+                    rptReport.Watermark.Image = System.Drawing.Image.FromStream(New MemoryStream(imgData))
                     If File.Exists(strLogo) Then
                         Kill(strLogo)
                     End If
