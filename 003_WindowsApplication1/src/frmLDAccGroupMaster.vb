@@ -614,7 +614,7 @@ Public Class frmLDAccGroupMaster
         Dim lcQry As String = ""
         lcQry = lcllsdetails.getLDAccountgroupMast(gcDatabase, 1, "", "", "", mcDatabase)
 
-        Dim lcBrowse As New FrmCommonBrowse
+        Using lcBrowse As New FrmCommonBrowse
         Dim lcArryString() As String
 
         With lcBrowse
@@ -636,6 +636,7 @@ Public Class frmLDAccGroupMaster
             Dim lsSql As String = " where code  = '" & lcArryString(1).Replace("'", "''") & "'"
             FindIndex(lsSql, lcArryString(0), True, False)
         End If
+        End Using
     End Sub
 
     Private Sub frmDelete() Implements IZensatroOperation.frmDelete
@@ -644,10 +645,10 @@ Public Class frmLDAccGroupMaster
         ' Delete goes through the same procedure, with mCucat carrying the mode.
         If ValidateNewData(lsMsg) Then
             Me.CommonAfterOperation(grVwFirmDetails)
-        End If
 
-        If Not lsMsg.Equals(String.Empty) Then
-            MsgBoxWithUserName(lsMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+            If Not lsMsg.Equals(String.Empty) Then
+                MsgBoxWithUserName(lsMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+            End If
         End If
     End Sub
 
@@ -688,6 +689,7 @@ Public Class frmLDAccGroupMaster
 
         ' The search result is split on ccdot, with the firm first and the code second.
         lcArryString = Split(lsfrmSearch.pcSearchRetString, ccdot)
+        lsfrmSearch.Dispose()
         If lcArryString.Count > 1 Then
             Dim lsSql As String = " where code  = '" & lcArryString(1).Replace("'", "''") & "'"
             FindIndex(lsSql, lcArryString(0), True, False)
