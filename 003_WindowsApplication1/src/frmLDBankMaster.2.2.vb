@@ -419,7 +419,7 @@ Partial Public Class frmLDBankMaster
         If Not pcDefaultfirm.Equals(String.Empty) Then
             ' Limits browsing to the default firm when one is set. Quotes are doubled as in
             ' DisplayRecord.
-            lcBrowseQuery = lcBrowseQuery & " where ldbo.bankaccts.firmnumber='" + pcDefaultfirm.Replace("'", "''") + "' "
+            lcBrowseQuery = lcBrowseQuery & " where FIRMNUMBER='" + pcDefaultfirm.Replace("'", "''") + "' "
         End If
         lcBrowseQuery = lcBrowseQuery & GetOrderBy()
         Dim lofrmComBrow As FrmCommonBrowse = New FrmCommonBrowse
@@ -431,12 +431,13 @@ Partial Public Class frmLDBankMaster
             .pcBrowseInputString = "firmnumber,Code,BankName,RTGS Bank Name"
             .mbmultivalue = True
             .ShowDialog(Me)
+            .Dispose()
             If .pcBrowRetString Is Nothing Then Exit Sub
         End With
         ' The browse result lists the firm number first and the code second, matching the order of
         ' pcBrowseInputString.
         Dim laQcResult As String() = Split(lofrmComBrow.pcBrowRetString, ",")
-        If laQcResult.Count > 0 Then
+        If laQcResult.Count > 1 Then
             Dim lcFindString As String = " Code = '" & laQcResult(1) & "'"
             FindIndex(lcFindString, laQcResult(0), True, False)
         End If
@@ -447,7 +448,7 @@ Partial Public Class frmLDBankMaster
         Dim lcBrowseQuery As String = GetDisplayQuery(3)
 
         If Not pcDefaultfirm.Equals(String.Empty) Then
-            lcBrowseQuery = lcBrowseQuery & " where ldbo.bankaccts.firmnumber='" + pcDefaultfirm.Replace("'", "''") + "' "
+            lcBrowseQuery = lcBrowseQuery & " where FIRMNUMBER='" + pcDefaultfirm.Replace("'", "''") + "' "
         End If
         Dim lofrmComBrow As New frmCommonSearch
         With lofrmComBrow
@@ -459,6 +460,7 @@ Partial Public Class frmLDBankMaster
             .SearchFiledsList = "LD-FirmNumber" & gc_FldDelim2 & "FIRMNUMBER" & gc_FldDelim & "LD-BankCode" & gc_FldDelim2 & "OOWNCODE" & gc_FldDelim & "LD-BankName" & gc_FldDelim2 & "FIBSACCT" & gc_FldDelim & _
                                  "LD-RTGS BankName" & gc_FldDelim2 & "CRTGSBANKNAME "
             .ShowDialog(Me)
+            .Dispose()
         End With
 
         Dim laQcResult As String() = Split(lofrmComBrow.pcSearchRetString, gc_FldDelim)
