@@ -78,10 +78,9 @@ Partial Public Class frmLDBankMaster
             .Add("" & IIf(chkAtomBank.CheckState = CheckState.Checked, 1, 0))
             .Add("" & ctxtatombankcode.Text)
             .Add("" & ctxtcommonifsccode.Text)
-            ' Both account lookups must hold a value before saving, because ToString is called on
-            ' EditValue directly.
-            .Add("" & lealphaaccount.EditValue.ToString())
-            .Add("" & leasbaaccount.EditValue.ToString())
+            ' An account lookup with no selected value is sent as an empty string.
+            .Add("" & Convert.ToString(lealphaaccount.EditValue))
+            .Add("" & Convert.ToString(leasbaaccount.EditValue))
             .Add("" & ntxtRTGSValueLimit.Text)
         End With
         loResult = ExecuteProcedure("", loParams, LdcCommFunc.oConnection, LdcCommFunc.cConnectionString, LdcCommFunc.cSchemas(0), 1)
