@@ -94,6 +94,7 @@ Partial Public Class frmLDBankMaster
             ' element 1 are used below.
             .mbmultivalue = True
             .ShowDialog(Me)
+            .Dispose()
 
             ' A Nothing result means the browse closed without a choice, so the current record
             ' stays as it is.
@@ -102,7 +103,7 @@ Partial Public Class frmLDBankMaster
             End If
         End With
         Dim mRetDetails() As String = Split(fBrow.pcBrowRetString, cDocStatus.ReturnStringSeparater)
-        If mRetDetails.Count > 0 Then
+        If mRetDetails.Count > 1 Then
             ' The ledger number is placed unquoted, so the filter reads as "col = 123".
             Dim filter As String = cColLedgerNo & " = " + mRetDetails(1) + " "
             FindIndex(filter, mRetDetails(0), True, False)
@@ -131,6 +132,7 @@ Partial Public Class frmLDBankMaster
             .SearchSQL = strQuery
             .SearchFiledsList = cDocStatus.CommonSearchColList
             .ShowDialog(Me)
+            .Dispose()
         End With
 
         Dim mRetDetails() As String = Split(fBrow.pcSearchRetString, cDocStatus.ReturnStringSeparater)
