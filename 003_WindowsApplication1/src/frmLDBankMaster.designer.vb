@@ -849,7 +849,7 @@ Partial Class frmLDBankMaster
         Me.SimpleLabelItem9.Name = "SimpleLabelItem9"
         Me.SimpleLabelItem9.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
         Me.SimpleLabelItem9.Size = New System.Drawing.Size(159, 24)
-        Me.SimpleLabelItem9.Text = "ATOM Bank"
+        Me.SimpleLabelItem9.Text = "Lien Code"
         Me.SimpleLabelItem9.TextSize = New System.Drawing.Size(107, 16)
         '
         'LayoutControlItem17
