@@ -202,7 +202,7 @@ Partial Public Class frmLDBranchmaster
                                 ' as BNHID and appended to the query.
                                 CommonStaticFields.BNHID = Rnd()
 
-                                branchdetailsqry = branchdetailsqry + " and BNH_ID='" + CommonStaticFields.BNHID
+                                branchdetailsqry = branchdetailsqry + " and BNH_ID='" + CommonStaticFields.BNHID + "'"
                                 Logger.WriteLog(LogCategory.Debug,
                                     "frmLDBranchMaster : BranchMaster Edititng :: (getting from report) :: before" +
                                     branchdetailsqry)
