@@ -62,6 +62,8 @@ Partial Public Class frmLDBranchmaster
             Dim lQuery As String = ""
             Dim err As String = ""
 
+            If Not lebranchkotak.Properties.DataSource Is Nothing Then Exit Sub
+
             lQuery = objclsLdMasterdetails.getLDBranchMaster(modGlobal.customer_code, 1, "", "Kotak", "", "", modGlobal.customername)
 
             With lebranchkotak.Properties
@@ -92,6 +94,7 @@ Partial Public Class frmLDBranchmaster
         If ctxtPanNo.Text <> "" Then
             If Not LDcommonFunctions.LD_PANCheck(ctxtPanNo.Text.Trim()) Then
                 XtraMessageBox.Show("Please Enter correct yr PAN Number", "CCM")
+                e.Cancel = True
                 sender.Focus()
                 Exit Sub
             Else
