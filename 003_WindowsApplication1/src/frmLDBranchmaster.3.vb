@@ -33,7 +33,7 @@ Partial Public Class frmLDBranchmaster
     Private Sub frmLDBranchmaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             If e.KeyCode = Keys.Escape Then
-                If XtraMessageBox.Show("JALVATRA", "Are you want to Close " & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
+                If XtraMessageBox.Show("Are you want to Close " & Me.Text, "JALVATRA", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                     bExit()
                 End If
             End If
@@ -133,7 +133,7 @@ Partial Public Class frmLDBranchmaster
     End Sub
 
     ''' <summary>
-    ''' Rowno starts from the navigator's current Position. Only First, Last, NextPage and PrevPage
+    ''' Rowno starts from the navigator's current Position. Only First, Last, Next, Prev, NextPage and PrevPage
     ''' change it; any other button loads the row at Position as it stands.
     ''' </summary>
     Private Sub DNFillDisplay_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.NavigatorButtonClickEventArgs) Handles DNFillDisplay.ButtonClick
@@ -144,9 +144,9 @@ Partial Public Class frmLDBranchmaster
                     Rowno = 0
                 Case "Last"
                     Rowno = dtbranchmaster.Rows.Count - 1
-                Case "NextPage"
+                Case "NextPage", "Next"
                     Rowno = Rowno + 1
-                Case "PrevPage"
+                Case "PrevPage", "Prev"
                     Rowno = Rowno - 1
             End Select
             ' Positions outside the table are ignored, with no audit entry. With 5 rows, NextPage
@@ -192,10 +192,11 @@ Partial Public Class frmLDBranchmaster
 
     ''' <summary>
     ''' The list is filled when the control's window handle is created, not in Load. The query runs
-    ''' once for each handle created.
+    ''' only while the list has no data source, so a recreated handle does not run it again.
     ''' </summary>
     Private Sub lebranchcmsciti_HandleCreated(sender As Object, e As EventArgs) Handles lebranchcmsciti.HandleCreated
         Try
+            If Not lebranchcmsciti.Properties.DataSource Is Nothing Then Exit Sub
             Dim cString As String = ""
             Dim cNewerr As String = ""
             cString = getLDBranchMaster(LegalEntityCode, 1, "", "CL_MODCD", "", "", DatabaseType)
@@ -220,6 +221,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub lebranchcmshdfc_HandleCreated(sender As Object, e As EventArgs) Handles lebranchcmshdfc.HandleCreated
         Try
+            If Not lebranchcmshdfc.Properties.DataSource Is Nothing Then Exit Sub
             Dim cString As String = ""
             Dim cNewerr As String = ""
             cString = getLDBranchMaster(LegalEntityCode, 1, "", "CL_LENDERCD", "", "", DatabaseType)
