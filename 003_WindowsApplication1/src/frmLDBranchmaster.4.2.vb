@@ -7,6 +7,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub lebranchtype_HandleCreated(sender As Object, e As EventArgs) Handles lebranchtype.HandleCreated
         Try
+            If Not lebranchtype.Properties.DataSource Is Nothing Then Exit Sub
             Dim lcquery3 As String = "" : Dim lcerror3 As String = ""
             ' This fixed list is built from DUAL rows so it can go through the same LD_DataTable
             ' path as the database-backed lookups. The stored value is the same text that is
@@ -32,6 +33,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub leregionalcode_HandleCreated(sender As Object, e As EventArgs) Handles leregionalcode.HandleCreated
         Try
+            If Not leregionalcode.Properties.DataSource Is Nothing Then Exit Sub
             Dim lcquery3 As String = "" : Dim lcerror3 As String = ""
             ' Region codes are read over the CMLDLINK database link, sorted by code.
             lcquery3 += "SELECT CROCODE FROM LDBO.TBLREGIONMASTER@CMLDLINK ORDER BY CROCODE "
@@ -63,9 +65,10 @@ Partial Public Class frmLDBranchmaster
             Dim lo_comm As New LDcommonFunctions
 
             ' The trimmed text is checked, so text made only of spaces is not skipped and reaches
-            ' the check as empty. Failure refocuses the box instead of setting e.Cancel.
+            ' the check as empty. Failure refocuses the box and sets e.Cancel.
             If lo_comm.LD_EmailCheck(sender.text.TRIM, False) = False Then
                 XtraMessageBox.Show("Enter Correct Email-Id", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
+                e.Cancel = True
                 sender.Focus()
                 lo_comm = Nothing
                 Exit Sub
@@ -175,11 +178,13 @@ Partial Public Class frmLDBranchmaster
         End Try
     End Sub
 
-    Private Sub grvwldbranchdetails_KeyDown(sender As Object, e As KeyEventArgs) Handles grvwldbranchdetails.KeyDown
+    Private Sub grvwldbranchdetails_KeyDown(sender As Object, e As KeyEventArgs) Handles grvwldbranchdetails.KeyUp
         Try
+            ' Like the click handler, keys are ignored during insert ("I") or update ("U").
+            If mcUact = "I" Or mcUact = "U" Then
+                Exit Sub
+            End If
             Dim other As Integer
-            ' Unlike the click handler, this responds to keys in every mode, including insert and
-            ' update.
             other = grvwldbranchdetails.GetFocusedDataSourceRowIndex
             If other >= 0 Then
                 DNFillDisplay.Position = grvwldbranchdetails.GetFocusedDataSourceRowIndex
@@ -201,6 +206,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub lebranchcmsyes_HandleCreated(sender As Object, e As EventArgs) Handles lebranchcmsyes.HandleCreated
         Try
+            If Not lebranchcmsyes.Properties.DataSource Is Nothing Then Exit Sub
             Dim lcquery3 As String = "" : Dim lcerror3 As String = ""
             ' These aliases must match the names used in the column, DisplayMember and ValueMember
             ' below. Only locations whose trimmed bank code is 'YES' are listed.
@@ -224,6 +230,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub leBranchSubType_HandleCreated(sender As Object, e As EventArgs) Handles leBranchSubType.HandleCreated
         Try
+            If Not leBranchSubType.Properties.DataSource Is Nothing Then Exit Sub
             Dim lcquery3 As String = "" : Dim lcerror3 As String = ""
             ' This is the same fixed-list approach as the branch-type lookup. Values are stored
             ' exactly as shown.
