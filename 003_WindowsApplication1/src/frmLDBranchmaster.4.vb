@@ -18,10 +18,11 @@ Partial Public Class frmLDBranchmaster
 #Region "Look Up Item Creation"
     ''' <summary>
     ''' The lookup is filled when the control's window handle is created, not on form load. If the
-    ''' handle is recreated, the query and Columns.Add run again.
+    ''' handle is recreated, the filled lookup is left as it is.
     ''' </summary>
     Private Sub lebranchcmsicici_HandleCreated(sender As Object, e As EventArgs) Handles lebranchcmsicici.HandleCreated
         Try
+            If Not lebranchcmsicici.Properties.DataSource Is Nothing Then Exit Sub
 
             Dim ssql As String = ""
             Dim dtset As String = ""
@@ -52,6 +53,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub lebranchcmsidbi_HandleCreated(sender As Object, e As EventArgs) Handles lebranchcmsidbi.HandleCreated
         Try
+            If Not lebranchcmsidbi.Properties.DataSource Is Nothing Then Exit Sub
 
             Dim ssql As String = ""
             Dim dtset As String = ""
@@ -76,6 +78,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub lebranchcmsscb_HandleCreated(sender As Object, e As EventArgs) Handles lebranchcmsscb.HandleCreated
         Try
+            If Not lebranchcmsscb.Properties.DataSource Is Nothing Then Exit Sub
 
             Dim ssql As String = ""
             Dim dtset As String = ""
@@ -98,6 +101,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub lebranchcmsuti_HandleCreated(sender As Object, e As EventArgs) Handles lebranchcmsuti.HandleCreated
         Try
+            If Not lebranchcmsuti.Properties.DataSource Is Nothing Then Exit Sub
 
             Dim ssql As String = ""
             Dim dtset As String = ""
@@ -122,6 +126,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub lebranchtype_HandleCreated(sender As Object, e As EventArgs) Handles lebranchtype.HandleCreated
         Try
+            If Not lebranchtype.Properties.DataSource Is Nothing Then Exit Sub
 
             Dim ssql As String = ""
             Dim dtset As String = ""
@@ -144,6 +149,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub leregionalcode_HandleCreated(sender As Object, e As EventArgs) Handles leregionalcode.HandleCreated
         Try
+            If Not leregionalcode.Properties.DataSource Is Nothing Then Exit Sub
 
             Dim ssql As String = ""
             Dim dtset As String = ""
@@ -190,6 +196,7 @@ Partial Public Class frmLDBranchmaster
                 XtraMessageBox.Show(EmailChk, ApplicationMsgCaption2 & Me.Text, MessageBoxButtons.OK)
                 ' After the message, focus goes back to the e-mail field.
                 sender.Focus()
+                e.Cancel = True
                 CommonFunctionsObject = Nothing
                 Exit Sub
 
@@ -225,7 +232,7 @@ Partial Public Class frmLDBranchmaster
                 ' late-bound as an Object.
                 If (Me.grvwldfirmname.GetRowCellValue(Me.grvwldfirmname.FocusedRowHandle, MstrLDBranchMaster.StatusCode) = 1) Then
                     Dim branchname As String
-                    branchname = Me.grvwldfirmname.GetRowCellValue(Me.grvwldfirmname.FocusedRowHandle, MstrLDBranchMaster.BranchName)
+                    branchname = Convert.ToString(Me.grvwldfirmname.GetRowCellValue(Me.grvwldfirmname.FocusedRowHandle, MstrLDBranchMaster.BranchName))
 
                     ' The mstatus column gets ApplicationMsgCaption in one branch and
                     ' ApplicationMsgCaption1 with a message in the other, depending on IfNull for
@@ -233,7 +240,7 @@ Partial Public Class frmLDBranchmaster
                     If (Not IfNull(Me.grvwldfirmname.GetRowCellValue(Me.grvwldfirmname.FocusedRowHandle, MstrLDBranchMaster.BranchName))) Then
                         Me.grvwldfirmname.SetRowCellValue(Me.grvwldfirmname.FocusedRowHandle, MstrColumnName.mstatus, ApplicationMsgCaption)
                     Else
-                        tempstring = Me.grvwldfirmname.GetRowCellValue(Me.grvwldfirmname.FocusedRowHandle, MstrLDBranchMaster.BranchName)
+                        tempstring = Convert.ToString(Me.grvwldfirmname.GetRowCellValue(Me.grvwldfirmname.FocusedRowHandle, MstrLDBranchMaster.BranchName))
                         Dim diaresult As DialogResult
                         diaresult = XtraMessageBox.Show(CompanyNameValidCaption & tempstring, ApplicationMsgCaption2 & Me.Text)
                         Me.grvwldfirmname.SetRowCellValue(Me.grvwldfirmname.FocusedRowHandle, MstrColumnName.mstatus, ApplicationMsgCaption1)
