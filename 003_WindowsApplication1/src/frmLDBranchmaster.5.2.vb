@@ -76,6 +76,7 @@ Partial Public Class frmLDBranchmaster
                     .pcBrowseInputString = "BRANCHCODE"
                     .mbmultivalue = True
                     .ShowDialog(Me)
+                    .Dispose()
                     If lcBrow.pcBrowRetString Is Nothing Then Exit Sub
                 End With
                 Dim Tmp() As String
@@ -168,6 +169,7 @@ Partial Public Class frmLDBranchmaster
         Try
             pHelpon = "LDBranch"
             loFrm.ShowDialog(Me)
+            loFrm.Dispose()
             pcLDFirmcode = ""
             If loFrm.pcSearchRetString <> "" Then
                 Dim Tmp() As String
@@ -238,11 +240,6 @@ Partial Public Class frmLDBranchmaster
                             Else
                                 ' Delete sends D for every selected firm.
                                 lcuact = mcUact
-                            End If
-                            If mcUact = "D" Then
-                                WaitForm.Instance("Deleting...", Me) = True
-                            Else
-                                WaitForm.Instance("Saving...", Me) = True
                             End If
                             Dim larlparam As New ArrayList
                             With larlparam
@@ -315,8 +312,16 @@ Partial Public Class frmLDBranchmaster
                                 .Add("icApregistrationno¥I¥C¥" & ctxtAPregno.Text.ToString.Trim)
 
                             End With
-                            WaitForm.Instance("Loading...", Nothing) = False
-                            lcresponse = LD_ExecProcedure("ZENSATRO.sp_ldbranch", larlparam, gcUserId, gcUserPass, gcDataString(0), 1L)
+                            If mcUact = "D" Then
+                                WaitForm.Instance("Deleting...", Me) = True
+                            Else
+                                WaitForm.Instance("Saving...", Me) = True
+                            End If
+                            Try
+                                lcresponse = LD_ExecProcedure("ZENSATRO.sp_ldbranch", larlparam, gcUserId, gcUserPass, gcDataString(0), 1L)
+                            Finally
+                                WaitForm.Instance("Loading...", Nothing) = False
+                            End Try
                             ' A response beginning with 99 means success, and the rest is the
                             ' message. On any other code the form stays in edit mode, so the user
                             ' can correct the data and save again.
