@@ -68,7 +68,7 @@ Partial Public Class frmLDBranchmaster
 
     End Sub
 
-    Private Sub grvwldbranchdetails_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles grvwldbranchdetails.KeyDown
+    Private Sub grvwldbranchdetails_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles grvwldbranchdetails.KeyUp
         Try
 
             ' This runs on every key the grid receives and, unlike the click handler, does not
@@ -97,6 +97,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub lebranchcmsyes_HandleCreated(sender As System.Object, e As System.EventArgs) Handles lebranchcmsyes.HandleCreated
         Try
+            If Not lebranchcmsyes.Properties.DataSource Is Nothing Then Exit Sub
             Dim dsstr As String = ""
             Dim errstr As String = ""
             ' Mode 1 with the "cms" argument returns the query for the cash management choices.
@@ -110,8 +111,6 @@ Partial Public Class frmLDBranchmaster
                 ' closes an open popup.
                 .ShowDropDown = ShowDropDown.Never
                 .ShowPopupShadow = False
-                ' If the handle is created again, this handler runs again and adds another "cms"
-                ' column beside the first.
                 .Columns.Add(New LookUpColumnInfo("cms", 20, "cms"))
                 .CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
                 .DisplayMember = "cms"
@@ -129,6 +128,7 @@ Partial Public Class frmLDBranchmaster
 
     Private Sub leBranchSubType_HandleCreated(sender As System.Object, e As System.EventArgs) Handles leBranchSubType.HandleCreated
         Try
+            If Not leBranchSubType.Properties.DataSource Is Nothing Then Exit Sub
             Dim dsstr As String = ""
             Dim errstr As String = ""
             ' Mode 4 returns the query for branch sub-type names.
@@ -159,43 +159,43 @@ Partial Public Class frmLDBranchmaster
             ' case, so "a" finds the same topic as "A". A Tag not listed below opens no help.
             Dim objhelp As Object = sender.Tag
             If objhelp = "A" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "frmLDBranchmaster_1.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "frmLDBranchmaster_1.htm")
             ElseIf objhelp = "M" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "frmLDBranchmaster_2.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "frmLDBranchmaster_2.htm")
             ElseIf objhelp = "E" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "frmLDBranchmaster_4.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "frmLDBranchmaster_4.htm")
             ElseIf objhelp = "D" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "frmLDBranchmaster_5.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "frmLDBranchmaster_5.htm")
             ElseIf objhelp = "V" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "frmLDBranchmaster_6.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "frmLDBranchmaster_6.htm")
             ElseIf objhelp = "L" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "frmLDBranchmaster_7.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "frmLDBranchmaster_7.htm")
             ElseIf objhelp = "P" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "frmLDBranchmaster_8.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "frmLDBranchmaster_8.htm")
             ElseIf objhelp = "hr" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "Hr.chm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "Hr.chm")
             ElseIf objhelp = "3" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "3.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "3.htm")
             ElseIf objhelp = "4" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "4.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "4.htm")
             ElseIf objhelp = "5" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "5.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "5.htm")
             ElseIf objhelp = "6" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "6.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "6.htm")
             ElseIf objhelp = "7" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "7.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "7.htm")
             ElseIf objhelp = "8" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "8.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "8.htm")
             ElseIf objhelp = "9" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "9.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "9.htm")
             ElseIf objhelp = "10" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "10.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "10.htm")
             ElseIf objhelp = "11" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "11.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "11.htm")
             ElseIf objhelp = "12" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "12.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "12.htm")
             ElseIf objhelp = "17" Then
-                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.TopicId, "17.htm")
+                Help.ShowHelp(Me, Application.StartupPath + "\" + "CcmERP.chm", HelpNavigator.Topic, "17.htm")
             End If
         End If
     End Sub
