@@ -220,11 +220,14 @@ Partial Public Class frmLDBranchmaster
                 lodr.Close()
                 Exit Sub
             End If
-            While lodr.Read()
-                ' NULL DPIDs are added as an empty item rather than skipped.
-                ccboDPID.Properties.Items.Add(IIf(IsDBNull(lodr("NDPID")), "", lodr("NDPID")))
-            End While
-            lodr.Close()
+            Try
+                While lodr.Read()
+                    ' NULL DPIDs are added as an empty item rather than skipped.
+                    ccboDPID.Properties.Items.Add(IIf(IsDBNull(lodr("NDPID")), "", lodr("NDPID")))
+                End While
+            Finally
+                lodr.Close()
+            End Try
             ' This is reached only after rows were read; both early exits leave the font
             ' unchanged.
             ccboDPID.Properties.Appearance.Font = New Font("Bookman Old Style", 7.8, FontStyle.Regular, GraphicsUnit.Point, Byte.MinValue)
