@@ -90,8 +90,8 @@ Partial Public Class frmLDBranchmaster
     End Sub
 
     Private Sub subFindBranch() Handles Me.MenuFind
+        Dim frm As New FrmCommonBrowse
         Try
-            Dim frm As New FrmCommonBrowse
             Dim strSql As String = String.Empty
             strSql = mobjclsLDBRmasterdetails.getLDBranchMaster(gnLngUserId, 5, "", "", "", "", gccnumberSymbol)
             With frm
@@ -117,6 +117,8 @@ Partial Public Class frmLDBranchmaster
 
         Catch ex As Exception
             MessageException(ex, Me)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -206,6 +208,8 @@ Partial Public Class frmLDBranchmaster
             End If
         Catch ex As Exception
             MessageException(ex, Me)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 End Class
