@@ -80,6 +80,7 @@ Partial Public Class frmLDBranchmaster
         ' Surrounding spaces are trimmed before the check.
         If PanNoCheck(ctxtPanNo.Text.Trim) = False Then
             XtraMessageBox.Show("Enter Proper Pan No.", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            e.Cancel = True
             ctxtPanNo.Focus()
         End If
     End Sub
