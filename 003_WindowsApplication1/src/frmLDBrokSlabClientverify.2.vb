@@ -92,10 +92,10 @@ Partial Public Class frmLDBrokSlabClientverify
                 .NullText = CStr(0)
             End With
 
-            ' Both dates start on day 01 of the month of existingcollection, built as a "yyyyMM"
-            ' string with "01" appended.
-            ddpfromdt.DateTime = Format(existingcollection, "yyyyMM") & "01"
-            ddptodt.DateTime = Format(existingcollection, "yyyyMM") & "01"
+            ' Both dates start on day 01 of the month of existingcollection, built from its year
+            ' and month.
+            ddpfromdt.DateTime = DateSerial(Year(existingcollection), Month(existingcollection), 1)
+            ddptodt.DateTime = DateSerial(Year(existingcollection), Month(existingcollection), 1)
 
             ' Refresh, Save and Excel stay disabled until later steps enable them.
             cmdRefresh.Enabled = False
