@@ -42,7 +42,8 @@ Partial Public Class frmLDBrokSlabClientverify
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.BrokSlabVerify, mGetAuditItem())
 
             mcTableId = "LDSLABMAST"
-            Dim writer As New System.IO.StreamWriter(gcReportDirectory & "\" & mcFileName, False, System.Text.Encoding.Default)
+            Try
+            Using writer As New System.IO.StreamWriter(gcReportDirectory & "\" & mcFileName, False, System.Text.Encoding.Default)
             Dim strLine As String = ""
             For lnctr As Integer = 0 To grVwBrokVerifyClient.RowCount - 1
                 strLine = ""
@@ -60,6 +61,11 @@ Partial Public Class frmLDBrokSlabClientverify
             Next
             writer.WriteLine("</ZensaTro>")
             writer.Close()
+            End Using
+            Catch ex As Exception
+                Dim result3 = XtraMessageBox.Show(Me, "Run Time Error: " & ex.Message & "Event: " & System.Reflection.MethodBase.GetCurrentMethod().Name, "Error Report")
+                Exit Sub
+            End Try
         Else
             Exit Sub
         End If
@@ -110,7 +116,7 @@ Partial Public Class frmLDBrokSlabClientverify
             FileClose(1)
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "g_LD.vb", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "g_LD.vb", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    lnError = CInt(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "g_LD.vb", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    lnError = CInt(Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "g_LD\.vb:line (\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value))
                 End If
             End If
             Dim result3 = XtraMessageBox.Show(Me, "Run Time Error: " & ex.Message & "Event: " & System.Reflection.MethodBase.GetCurrentMethod().Name & " at line no. " & lnError, "Error Report")
@@ -241,7 +247,7 @@ Partial Public Class frmLDBrokSlabClientverify
             FileClose(1)
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "g_LD.vb", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "g_LD.vb", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    lnError = CInt(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "g_LD.vb", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    lnError = CInt(Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "g_LD\.vb:line (\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value))
                 End If
             End If
             Dim result3 = XtraMessageBox.Show(Me, "Run Time Error: " & ex.Message & "Event: " & System.Reflection.MethodBase.GetCurrentMethod().Name & " at line no. " & lnError, "Error Report")
