@@ -40,7 +40,7 @@ Partial Public Class frmLDBrokSlabClientverify
         End If
         ' This runs before the Try, so any exception while reading the focused cell is not passed
         ' to Unhandled_exception_Handling.
-        Dim mcWhereCnd As String = grVwBrokVerifyClient.GetRowCellValue(grVwBrokVerifyClient.FocusedRowHandle, "clientcode").ToString()
+        Dim mcWhereCnd As String = Convert.ToString(grVwBrokVerifyClient.GetRowCellValue(grVwBrokVerifyClient.FocusedRowHandle, "clientcode"))
         Dim wait As WaitDialogForm = Nothing
         ' The dialog appears as soon as it is created and stays up through the first four loads.
         wait = New WaitDialogForm("Please Wait ..", "Loading Client Records " & mcWhereCnd)
@@ -288,6 +288,7 @@ Partial Public Class frmLDBrokSlabClientverify
         Catch ex As Exception
             ' Any failure in the five loads stops the remaining ones. Grids loaded before the
             ' failure show this client, while the later grids keep their earlier data.
+            wait.Dispose()
             Unhandled_exception_Handling(ex, Me)
         End Try
     End Sub
