@@ -136,8 +136,8 @@ Public Class frmLDBrokSlabClientverify
 
             ' Both dates start at the system date. Refresh stays disabled until the to-date is
             ' validated.
-            ddpfromdt.DateTime = Format(gcSystemdate, "dd/MM/yyyy")
-            ddptodt.DateTime = Format(gcSystemdate, "dd/MM/yyyy")
+            ddpfromdt.DateTime = DateTime.ParseExact(Format(gcSystemdate, "dd/MM/yyyy"), "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture)
+            ddptodt.DateTime = DateTime.ParseExact(Format(gcSystemdate, "dd/MM/yyyy"), "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture)
             cmdRefresh.Enabled = False
             cmdSave.Enabled = False
             cmdExcel.Enabled = False
@@ -209,12 +209,11 @@ Public Class frmLDBrokSlabClientverify
         Dim lnline As Integer
         Try
         Catch ex As Exception
-            ' The line number is taken from the text after the first ":line" in the stack trace.
-            ' The +6 skips ":line" and the following space. Without line info in the trace, 0 is
-            ' shown.
+            ' The line number is the number after the first ":line" in the stack trace. Without
+            ' line info in the trace, 0 is shown.
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnline = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnline = Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value)
                 Else
                     lnline = 0
                 End If
@@ -255,7 +254,7 @@ Public Class frmLDBrokSlabClientverify
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnLine = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnLine = Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value)
                 Else
                     lnLine = 0
                 End If
@@ -305,7 +304,7 @@ Public Class frmLDBrokSlabClientverify
 
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnline = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnline = Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value)
                 Else
                     lnline = 0
                 End If
@@ -481,7 +480,7 @@ Public Class frmLDBrokSlabClientverify
                     FileClose(1)
                     If Regex.IsMatch(ex.StackTrace, ":line") Then
                         If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                            lnline = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                            lnline = Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value)
                         Else
                             lnline = 0
                         End If
@@ -621,7 +620,7 @@ Public Class frmLDBrokSlabClientverify
             FileClose(1)
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnline = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnline = Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value)
                 Else
                     lnline = 0
                 End If
@@ -666,9 +665,6 @@ Public Class frmLDBrokSlabClientverify
                     lnhandle = e.RowHandle
                     If lcOldBroker <> lcNewBroker Then
                         e.Appearance.ForeColor = Color.Red
-                        grVwJobbing.MakeRowVisible(lnhandle, True)
-                    Else
-                        grVwJobbing.MakeRowVisible(lnhandle, False)
                     End If
                 End If
             ElseIf e.Column.FieldName = "Old Valid UptoDt" Or e.Column.FieldName = "New Valid UptoDt" Then
@@ -823,7 +819,7 @@ Public Class frmLDBrokSlabClientverify
     Private Sub grVwBrokVerifyClient_DoubleClick(sender As System.Object, e As System.EventArgs) Handles grVwBrokVerifyClient.DoubleClick
         If grVwBrokVerifyClient.FocusedColumn.FieldName <> "CLDOWNCODE" Then Exit Sub
         If mcOption = "Transmit" Then Exit Sub
-        Dim lcCode As String = grVwBrokVerifyClient.GetRowCellValue(grVwBrokVerifyClient.FocusedRowHandle, "CLDOWNCODE").ToString
+        Dim lcCode As String = Convert.ToString(grVwBrokVerifyClient.GetRowCellValue(grVwBrokVerifyClient.FocusedRowHandle, "CLDOWNCODE"))
         Dim fm As New DevExpress.Utils.WaitDialogForm("Please Wait", "Importing Brokerage Details for Client " & lcCode)
         Try
             ' Doubles quotes because the code is placed inside SQL literals below.
@@ -1033,6 +1029,8 @@ Public Class frmLDBrokSlabClientverify
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            fm.Dispose()
         End Try
     End Sub
 
