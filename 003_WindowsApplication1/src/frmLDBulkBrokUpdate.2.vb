@@ -88,12 +88,18 @@ Public Class frmLDBulkBrokUpdate
             ' Only the name without its folder is kept. Import and transmit pass it as icfilename,
             ' with gcOutputfolder as the directory.
             mcfilename = frmMenu.Cmdlg.SafeFileName
+            cmdTransmittold.Enabled = False
+            For Each lsitem In brMainMenu.Items
+                If lsitem.name = "Import" Then
+                    lsitem.enabled = False
+                End If
+            Next
         Else
             PictureEdit1.Visible = False
             Exit Sub
         End If
         ' The text from the first dot to the end must read ".CSV", in any letter case.
-        If UCase(mcfilename.Substring(mcfilename.IndexOf("."), mcfilename.Length - mcfilename.IndexOf("."))) <> ".CSV" Then
+        If mcfilename.IndexOf(".") < 0 OrElse UCase(mcfilename.Substring(mcfilename.IndexOf("."), mcfilename.Length - mcfilename.IndexOf("."))) <> ".CSV" Then
             XtraMessageBox.Show("Incorrect File Format, Please Select .CSV File", Me.Text)
             PictureEdit1.Visible = False
             Exit Sub
@@ -101,7 +107,7 @@ Public Class frmLDBulkBrokUpdate
         mlocalpath = frmMenu.Cmdlg.FileName
         moutputfile = gcLocalOutPutFolder & "\" & mcfilename
         FileCopy(mlocalpath, moutputfile)
-        ' If the transfer fails, Import stays disabled and the Transmit button keeps its state.
+        ' If the transfer fails, Import stays disabled and the Transmit button stays disabled.
         If Not Ftptransfer(gcLocalOutPutFolder, mcfilename) Then
             Exit Sub
         End If
@@ -184,6 +190,7 @@ Public Class frmLDBulkBrokUpdate
 
             PictureEdit1.Visible = False
         Catch ex As Exception
+            PictureEdit1.Visible = False
             CatchOperations(ex, Me)
         End Try
 
@@ -392,7 +399,7 @@ Public Class frmLDBulkBrokUpdate
                 ' Allows a new file name to be entered.
                 .CheckFileExists = False
                 .CheckPathExists = True
-                .ShowDialog()
+                If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             End With
             If frmMenu.Cmdlg.FileName = "" Then
                 Exit Sub
