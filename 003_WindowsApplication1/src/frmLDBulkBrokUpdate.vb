@@ -101,9 +101,16 @@ Public Class frmLDBulkBrokUpdate : Inherits XtraForm : Implements IMenuDetails
     ' Only names whose text from the first dot is ".xls" pass, and Option Compare Text makes
     ' this case-insensitive. "rates.XLS" passes, while "rates.xlsx" and "rates.v2.xls" are
     ' rejected.
-    If UCase((strFilnam).Substring(strFilnam.IndexOf("."), strFilnam.Length - strFilnam.IndexOf("."))) <> ".XLS" Then
+    If strFilnam.IndexOf(".") < 0 OrElse UCase((strFilnam).Substring(strFilnam.IndexOf("."), strFilnam.Length - strFilnam.IndexOf("."))) <> ".XLS" Then
       Dim msgresult As DialogResult = XtraMessageBox.Show("Incorrect File Selected, Please select the Excel file..!!!", Me.Text)
       PictureEdit1.Visible = False
+      strFilnam = ""
+      For Each rejItem As Object In Me.brMainMenu.Items
+        If rejItem.Name = "mnuform" Then
+          rejItem.Enabled = False
+        End If
+      Next
+      Me.cmdTransmittold.Enabled = False
       Exit Sub
     End If
     strFilePath = frmMenu.Cmdlg.FileName
@@ -214,6 +221,7 @@ Public Class frmLDBulkBrokUpdate : Inherits XtraForm : Implements IMenuDetails
         PictureEdit1.Visible = False
       End If
     Catch ex As Exception
+      PictureEdit1.Visible = False
       ShowError(ex, Me)
     End Try
   End Sub
