@@ -125,9 +125,9 @@ Partial Public Class frmLDClientImport
                 ElseIf .Number = 1005 Then
                     'ORA-01005: null password given; logon denied
                     p_ErrorMessage = p_ErrorMessage & "Null password given. "
-                ' This branch also tests ErrorCode rather than Number, so it can match on a
-                ' different property than the other branches.
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ' This branch tests Number for two codes, 1014 and 1090, like the other
+                ' branches.
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage = p_ErrorMessage & "Please contact database administrator."
                 ElseIf .Number = 1017 Then
                     'ORA-01017: invalid username/password; logon denied
@@ -243,7 +243,7 @@ Partial Public Class frmLDClientImport
                 ElseIf .Number = 1005 Then
                     'ORA-01005: null password given; logon denied
                     p_ErrorMessage = p_ErrorMessage & "Null password given. "
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage = p_ErrorMessage & "Please contact database administrator."
                 ElseIf .Number = 1017 Then
                     'ORA-01017: invalid username/password; logon denied
@@ -353,7 +353,7 @@ Partial Public Class frmLDClientImport
                 ElseIf .Number = 1005 Then
                     'ORA-01005: null password given; logon denied
                     p_ErrorMessage = p_ErrorMessage & "Null password given. "
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage = p_ErrorMessage & "Please contact database administrator."
                 ElseIf .Number = 1017 Then
                     'ORA-01017: invalid username/password; logon denied
@@ -396,14 +396,14 @@ Partial Public Class frmLDClientImport
 #Region " Open Connection Instance - 3 "
 
     ''' <summary>
-    ''' Runs LD_Connect2 only when gConnectionOpen1 is Closed, so whether gConnectionOpen2 is opened
-    ''' here depends on the state of the second instance.
+    ''' Runs LD_Connect2 only when gConnectionOpen2 is Closed, so whether gConnectionOpen2 is opened
+    ''' here depends on the state of the third instance.
     ''' </summary>
     Private Function Open_Connection2()
 
         Try
 
-            If gConnectionOpen1.State = ConnectionState.Closed Then
+            If gConnectionOpen2.State = ConnectionState.Closed Then
 
                 lv_UserName = CryptingEngine.Encrypt(cLdUserName)
                 lv_PassWord = CryptingEngine.Encrypt(cLdPassWord)
@@ -463,7 +463,7 @@ Partial Public Class frmLDClientImport
                 ElseIf .Number = 1005 Then
                     'ORA-01005: null password given; logon denied
                     p_ErrorMessage = p_ErrorMessage & "Null password given. "
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage = p_ErrorMessage & "Please contact database administrator."
                 ElseIf .Number = 1017 Then
                     'ORA-01017: invalid username/password; logon denied
