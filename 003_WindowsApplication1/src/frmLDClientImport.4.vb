@@ -24,13 +24,13 @@ Partial Public Class frmLDClientImport
     Private errmsg As String
 
     ''' <summary>
-    ''' Reconnects through LD_Connect3 when gConnectionOpen1 is Closed. Failures are shown in a
+    ''' Reconnects through LD_Connect3 when gConnectionOpen3 is Closed. Failures are shown in a
     ''' message box rather than passed to the caller.
     ''' </summary>
     Private Function GL_OpenConnection2() As Object
 
         Try
-            If gConnectionOpen1.State = ConnectionState.Closed Then
+            If gConnectionOpen3.State = ConnectionState.Closed Then
                 pcUsername = CryptingEngine.Encrypt(GV_LoginUser)
                 pcPassword = CryptingEngine.Encrypt(GV_LoginPassword)
                 If LD_Connect3(pcUsername, pcPassword, GV_Database(0), errmsg, "") = False Then
@@ -99,7 +99,7 @@ Partial Public Class frmLDClientImport
                     p_ErrorMessage += CCMConstants.serverStopService
                 ElseIf .Number = 1005 Then
                     p_ErrorMessage += CCMConstants.nullPassword
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage += CCMConstants.serverStartService
                 ElseIf .Number = 1017 Then
                     p_ErrorMessage += CCMConstants.invalidIDPassword
@@ -207,7 +207,7 @@ Partial Public Class frmLDClientImport
                     p_ErrorMessage += CCMConstants.serverStopService
                 ElseIf .Number = 1005 Then
                     p_ErrorMessage += CCMConstants.nullPassword
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage += CCMConstants.serverStartService
                 ElseIf .Number = 1017 Then
                     p_ErrorMessage += CCMConstants.invalidIDPassword
@@ -306,7 +306,7 @@ Partial Public Class frmLDClientImport
                     p_ErrorMessage += CCMConstants.serverStopService
                 ElseIf .Number = 1005 Then
                     p_ErrorMessage += CCMConstants.nullPassword
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage += CCMConstants.serverStartService
                 ElseIf .Number = 1017 Then
                     p_ErrorMessage += CCMConstants.invalidIDPassword
@@ -405,7 +405,7 @@ Partial Public Class frmLDClientImport
                     p_ErrorMessage += CCMConstants.serverStopService
                 ElseIf .Number = 1005 Then
                     p_ErrorMessage += CCMConstants.nullPassword
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage += CCMConstants.serverStartService
                 ElseIf .Number = 1017 Then
                     p_ErrorMessage += CCMConstants.invalidIDPassword
