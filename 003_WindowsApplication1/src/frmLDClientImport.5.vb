@@ -74,7 +74,7 @@ Partial Public Class frmLDClientImport
                     p_ErrorMessage += "Jangan Gunakan Password Kosong"
                 ' These network failures, like 12154 and 12203, share the same "server not found"
                 ' text.
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage += "SERVER TIDAK DITEMUKAN" & _
                                     Chr(13) & _
                                     vbCrLf & _
