@@ -117,7 +117,7 @@ Partial Public Class frmLDClientImport
         Catch ex As Exception
             ' The error entry holds the firm number, the procedure name, the message, the inner
             ' exception and the stack trace, separated by line breaks.
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_CATEGORY_DATA]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_CATEGORY_DATA]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             DM_CAPTHU_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -145,7 +145,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_EPAY_COLLECTOR] Done")
             DM_DVHC_QX_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_EPAY_COLLECTOR]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_EPAY_COLLECTOR]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             DM_DVHC_QX_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -171,7 +171,7 @@ Partial Public Class frmLDClientImport
             ' logged. The user sees the same result as in the other steps.
             DM_CHUCDANH_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             waitDialog_importing.Dispose()
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_POSITION_DATA]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_POSITION_DATA]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             blnOK = False
             CCMService.Common.ClientMessageBox.Show("Import dá»¯ liá»‡u thÃ nh cÃ´ng " & CStr(vbCrLf) & " chi tiết hãy xem file Log" & CStr(vbCrLf) & "Hãy thoát khỏi chương trình vào lại để được thuực hiện lại từ đầu. ", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
             Dim result As DialogResult = CCMService.Common.ClientMessageBox.Show("Quý khách có cần hỗ trợ ?", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
@@ -189,7 +189,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_DEPARTMENT] Done")
             DM_PHONGBAN_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_DEPARTMENT]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_DEPARTMENT]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             DM_PHONGBAN_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -209,7 +209,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_EMPLOYEE_DECISION_TYPE] Done")
             LOAIQUYETDINH_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_EMPLOYEE_DECISION_TYPE]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_EMPLOYEE_DECISION_TYPE]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             LOAIQUYETDINH_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -232,7 +232,7 @@ Partial Public Class frmLDClientImport
             ' In this step the status is assigned first and the dialog is disposed before blnOK is
             ' cleared. The outcome is the same as in the other steps.
             LICHNGHI_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CALENDAR]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CALENDAR]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             waitDialog_importing.Dispose()
             blnOK = False
             Dim resultInfo As DialogResult = CCMService.Common.ClientMessageBox.Show("Import dá»¯ liá»‡u thÃ nh cÃ´ng " & CStr(vbCrLf) & " chi tiết hãy xem file Log" & CStr(vbCrLf) & "Hãy thoát khỏi chương trình vào lại để được thuực hiện lại từ đầu. ", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
@@ -253,7 +253,7 @@ Partial Public Class frmLDClientImport
         Catch ex As Exception
             DM_LOAICHUCVU_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_POSITION_TYPE_DATA]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_POSITION_TYPE_DATA]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             waitDialog_importing.Dispose()
             CCMService.Common.ClientMessageBox.Show("Import dá»¯ liá»‡u thÃ nh cÃ´ng " & CStr(vbCrLf) & " chi tiết hãy xem file Log" & CStr(vbCrLf) & "Hãy thoát khỏi chương trình vào lại để được thuực hiện lại từ đầu. ", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
             CCMService.Common.ClientMessageBox.Show("Quý khách có cần hỗ trợ ?", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
@@ -273,7 +273,7 @@ Partial Public Class frmLDClientImport
         Catch ex As Exception
             DM_LOAIQUANHE_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_FAMILY_RELATION_DATA]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_FAMILY_RELATION_DATA]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             waitDialog_importing.Dispose()
             CCMService.Common.ClientMessageBox.Show("Import dá»¯ liá»‡u thÃ nh cÃ´ng " & CStr(vbCrLf) & " chi tiết hãy xem file Log" & CStr(vbCrLf) & "Hãy thoát khỏi chương trình vào lại để được thuực hiện lại từ đầu. ", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
             Dim result As DialogResult = CCMService.Common.ClientMessageBox.Show("Quý khách có cần hỗ trợ ?", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
@@ -293,7 +293,7 @@ Partial Public Class frmLDClientImport
         Catch ex As Exception
             DM_LOAITHUONGTAT_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_DISABLED_DATA]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_DISABLED_DATA]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             waitDialog_importing.Dispose()
             Dim resultInfo As DialogResult = CCMService.Common.ClientMessageBox.Show("Import dá»¯ liá»‡u thÃ nh cÃ´ng " & CStr(vbCrLf) & " chi tiết hãy xem file Log" & CStr(vbCrLf) & "Hãy thoát khỏi chương trình vào lại để được thuực hiện lại từ đầu. ", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
             CCMService.Common.ClientMessageBox.Show("Quý khách có cần hỗ trợ ?", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
@@ -313,7 +313,7 @@ Partial Public Class frmLDClientImport
         Catch ex As Exception
             DM_TONGIAO_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_RELIGON_DATA]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_RELIGON_DATA]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             waitDialog_importing.Dispose()
             CCMService.Common.ClientMessageBox.Show("Import dá»¯ liá»‡u thÃ nh cÃ´ng " & CStr(vbCrLf) & " chi tiết hãy xem file Log" & CStr(vbCrLf) & "Hãy thoát khỏi chương trình vào lại để được thuực hiện lại từ đầu. ", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
             Dim result As DialogResult = CCMService.Common.ClientMessageBox.Show("Quý khách có cần hỗ trợ ?", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
@@ -333,7 +333,7 @@ Partial Public Class frmLDClientImport
         Catch ex As Exception
             DM_LOAIDINH_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_RELIGION_IDOLATRY_DATA]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_RELIGION_IDOLATRY_DATA]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             waitDialog_importing.Dispose()
             CCMService.Common.ClientMessageBox.Show("Import dá»¯ liá»‡u thÃ nh cÃ´ng " & CStr(vbCrLf) & " chi tiết hãy xem file Log" & CStr(vbCrLf) & "Hãy thoát khỏi chương trình vào lại để được thuực hiện lại từ đầu. ", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
             Dim result As DialogResult = CCMService.Common.ClientMessageBox.Show("Quý khách có cần hỗ trợ ?", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
@@ -351,7 +351,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_M_NTNS_SALARY_DATA] Done")
             DM_LUONG_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_SALARY_DATA]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_SALARY_DATA]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             DM_LUONG_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -371,7 +371,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_M_NTNS_DISPENSARY_DATA] Done")
             DM_CHUCNANG_TAISAN_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_DISPENSARY_DATA]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_DISPENSARY_DATA]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             DM_CHUCNANG_TAISAN_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -391,7 +391,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_M_NTNS_POSITION_FIELD_DATA] Done")
             DM_HINHTHUCHINHPHAT_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_POSITION_FIELD_DATA]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_M_NTNS_POSITION_FIELD_DATA]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             DM_HINHTHUCHINHPHAT_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -412,7 +412,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_15] Done")
             Category15_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_15]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_15]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category15_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -433,7 +433,7 @@ Partial Public Class frmLDClientImport
         Catch ex As Exception
             ' Unlike the other steps, this failure is written through Logger.WriteLog and not
             ' Logger.WriteMigrateLog.
-            Logger.WriteLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_16]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_16]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category16_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -452,7 +452,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_17] Done")
             Category17_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_17]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_17]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category17_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -471,7 +471,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_18] Done")
             Category18_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_18]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_18]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category18_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -490,7 +490,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_19] Done")
             Category19_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_19]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_19]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category19_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -509,7 +509,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_20] Done")
             Category20_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_20]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_20]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category20_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -528,7 +528,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_21] Done")
             Category21_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_21]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_21]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category21_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -547,7 +547,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_22] Done")
             Category22_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_22]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_22]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category22_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -566,7 +566,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_23] Done")
             Category23_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_23]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_23]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category23_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -585,7 +585,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_24] Done")
             Category24_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_24]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_24]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category24_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -604,7 +604,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_25] Done")
             Category25_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_25]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_25]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category25_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -623,7 +623,7 @@ Partial Public Class frmLDClientImport
             Logger.WriteMigrateLog(LogCategory.Oracle, "[TCQT_FM000_WELRONIX.DELETE_CATEGORY_26] Done")
             Category26_deleted = ""
         Catch ex As Exception
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_26]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_26]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category26_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
@@ -643,7 +643,7 @@ Partial Public Class frmLDClientImport
             Category27_deleted = ""
         Catch ex As Exception
             ' This is the last delete. Its failure stops the run before any import task starts.
-            Logger.WriteMigrateLog(LogCategory.Error, leFirmNumber.EditValue + "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_27]:" + ex.Message + vbCrLf + ex.InnerException + vbCrLf + ex.StackTrace)
+            Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(leFirmNumber.EditValue) & "- [TCQT_FM000_WELRONIX.DELETE_CATEGORY_27]:" & ex.Message & vbCrLf & Convert.ToString(ex.InnerException) & vbCrLf & ex.StackTrace)
             Category27_deleted = "Xử lý dữ liệu : đã xảy ra lỗi!"
             blnOK = False
             waitDialog_importing.Dispose()
