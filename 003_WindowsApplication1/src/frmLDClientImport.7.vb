@@ -53,8 +53,9 @@ Partial Public Class frmLDClientImport
         If grvwClientList.RowCount > 60000 Then
             Dim filename As String
             filename = ShowSaveFileDialog("excelfiles")
+            If filename = "" Then Exit Sub
             Dim success As Boolean = ExportGriddatatoExcel(grvwClientList, filename, ", ")
-            DevExpress.XtraEditors.XtraMessageBox.Show(Me, "print_file_toolarge", "print_excelfile" & Me.Text, MessageBoxButtons.OK)
+            If success Then DevExpress.XtraEditors.XtraMessageBox.Show(Me, "print_file_toolarge", "print_excelfile" & Me.Text, MessageBoxButtons.OK)
         Else
             'Only for Small Amount records should be allowed to be export to reports, as it take serveral minutes to process.
             Dim dtData As DataTable = ConvertGridViewToDataTable(grvwClientList)
@@ -105,7 +106,7 @@ Partial Public Class frmLDClientImport
                     sSQL = sSQL & grvwClientList.GetRowCellValue(i, "CLNT_NBR").ToString.Trim & ", "
                 End If
             Next
-            sSQL = sSQL.Substring(0, sSQL.Length - 1)
+            sSQL = sSQL.Substring(0, sSQL.Length - 2)
             Return sSQL
         Catch ex As Exception
             ErrorHandler(ex, Me)
@@ -297,7 +298,11 @@ Partial Public Class frmLDClientImport
                 grLDClientList.DataSource = dt
                 ' When the box was unchecked, this raises CheckedChanged, which marks every loaded
                 ' client as selected and updates the counts.
-                chkSelectAll.Checked = True
+                If chkSelectAll.Checked Then
+                    chkSelectAll_CheckedChanged(chkSelectAll, EventArgs.Empty)
+                Else
+                    chkSelectAll.Checked = True
+                End If
             Else
                 Dim dlgResult As DialogResult = ShowMessageBox("firmrelation_noclnt_care_ticket", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                 grLDClientList.DataSource = Nothing
