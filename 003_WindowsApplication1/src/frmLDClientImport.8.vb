@@ -95,12 +95,13 @@ Partial Public Class frmLDClientImport
                 Logger.WriteMigrateLog(LogCategory.Info, "")
                 Dim rowCount As Integer = e.ExecuteNonQuery()
                 Logger.WriteMigrateLog(LogCategory.Info, "")
+                ImportForm.gTransaction2.Commit()
                 Result2 = ""
                 ImportForm.gConnectionOpen2.Close()
             Catch f As Exception
                 ' The ?. keeps a missing inner exception from throwing inside the handler. The
                 ' resulting Nothing adds no text to the message.
-                Logger.WriteMigrateLog(LogCategory.Error, ImportForm.leFirmNumber.EditValue + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
+                Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(ImportForm.leFirmNumber.EditValue) + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
                 ' The connection is closed on the failure path too, so a failed job does not keep
                 ' its slot's connection open.
                 ImportForm.gConnectionOpen2.Close()
@@ -126,11 +127,12 @@ Partial Public Class frmLDClientImport
                 Logger.WriteMigrateLog(LogCategory.Info, "")
                 Dim rowCount As Integer = e.ExecuteNonQuery()
                 Logger.WriteMigrateLog(LogCategory.Info, "")
+                ImportForm.gTransaction3.Commit()
                 Result3 = ""
                 ImportForm.gConnectionOpen3.Close()
             Catch f As Exception
                 ImportForm.gConnectionOpen3.Close()
-                Logger.WriteMigrateLog(LogCategory.Error, ImportForm.leFirmNumber.EditValue + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
+                Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(ImportForm.leFirmNumber.EditValue) + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
                 Result3 = ""
             End Try
             Return Nothing
@@ -152,12 +154,13 @@ Partial Public Class frmLDClientImport
                 Logger.WriteMigrateLog(LogCategory.Info, "")
                 Dim rowCount As Integer = e.ExecuteNonQuery()
                 Logger.WriteMigrateLog(LogCategory.Info, "")
+                ImportForm.gTransaction4.Commit()
                 Result4 = ""
                 ImportForm.gConnectionOpen4.Close()
             Catch f As Exception
                 Result4 = ""
                 ImportForm.gConnectionOpen4.Close()
-                Logger.WriteMigrateLog(LogCategory.Error, ImportForm.leFirmNumber.EditValue + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
+                Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(ImportForm.leFirmNumber.EditValue) + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
             End Try
             Return Nothing
         End Function
@@ -178,10 +181,11 @@ Partial Public Class frmLDClientImport
                 Logger.WriteMigrateLog(LogCategory.Info, "")
                 e.ExecuteNonQuery()
                 Logger.WriteMigrateLog(LogCategory.Info, "")
+                ImportForm.gTransaction5.Commit()
                 Result5 = ""
                 ImportForm.gConnectionOpen5.Close()
             Catch f As Exception
-                Logger.WriteMigrateLog(LogCategory.Error, ImportForm.leFirmNumber.EditValue + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
+                Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(ImportForm.leFirmNumber.EditValue) + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
                 Result5 = ""
                 ImportForm.gConnectionOpen5.Close()
             End Try
@@ -201,11 +205,12 @@ Partial Public Class frmLDClientImport
                 Logger.WriteMigrateLog(LogCategory.Info, "")
                 Dim rowCount As Integer = e.ExecuteNonQuery()
                 Logger.WriteMigrateLog(LogCategory.Info, "")
+                ImportForm.gTransaction6.Commit()
                 Result6 = ""
                 ImportForm.gConnectionOpen6.Close()
             Catch f As Exception
                 Result6 = ""
-                Logger.WriteMigrateLog(LogCategory.Error, ImportForm.leFirmNumber.EditValue + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
+                Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(ImportForm.leFirmNumber.EditValue) + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
                 ImportForm.gConnectionOpen6.Close()
             End Try
             Return Nothing
@@ -224,11 +229,12 @@ Partial Public Class frmLDClientImport
                 Logger.WriteMigrateLog(LogCategory.Info, "")
                 Dim rowCount As Integer = e.ExecuteNonQuery()
                 Logger.WriteMigrateLog(LogCategory.Info, "")
+                ImportForm.gTransaction7.Commit()
                 Result7 = ""
                 ImportForm.gConnectionOpen7.Close()
             Catch f As Exception
                 Result7 = ""
-                Logger.WriteMigrateLog(LogCategory.Error, ImportForm.leFirmNumber.EditValue + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
+                Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(ImportForm.leFirmNumber.EditValue) + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
                 ImportForm.gConnectionOpen7.Close()
             End Try
             Return Nothing
@@ -248,14 +254,15 @@ Partial Public Class frmLDClientImport
                 e.Transaction = ImportForm.gTransaction8
                 e.CommandText = ""
                 Dim paramIndex As Integer = e.Parameters.Add(MigrateParameter.Clone())
-                Logger.WriteMigrateLog(LogCategory.Info, ImportForm.leFirmNumber.EditValue + "")
+                Logger.WriteMigrateLog(LogCategory.Info, Convert.ToString(ImportForm.leFirmNumber.EditValue) + "")
                 Dim rowCount As Integer = e.ExecuteNonQuery()
-                Logger.WriteMigrateLog(LogCategory.Info, ImportForm.leFirmNumber.EditValue + "")
+                Logger.WriteMigrateLog(LogCategory.Info, Convert.ToString(ImportForm.leFirmNumber.EditValue) + "")
+                ImportForm.gTransaction8.Commit()
                 Result8 = ""
                 ImportForm.gConnectionOpen8.Close()
             Catch f As Exception
                 Result8 = ""
-                Logger.WriteMigrateLog(LogCategory.Error, ImportForm.leFirmNumber.EditValue + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
+                Logger.WriteMigrateLog(LogCategory.Error, Convert.ToString(ImportForm.leFirmNumber.EditValue) + "" + f.Message + "" + f.InnerException?.ToString() + "" + f.StackTrace)
                 ImportForm.gConnectionOpen8.Close()
             End Try
             Return Nothing
