@@ -68,7 +68,9 @@ Public Class frmLDClientImport
         Catch ex As Exception
             CatchOperations(ex, Me)
         Finally
-            fr_dt.Dispose()
+            If Not fr_dt Is Nothing Then
+                fr_dt.Dispose()
+            End If
             fr_dt = Nothing
         End Try
     End Sub
@@ -376,7 +378,7 @@ Public Class frmLDClientImport
                   "       and a.oowncode=accountbank.oowncode" & _
                   "       and a.firmnumber=accountbank.firmnumber"
         Else
-            sql = "select 1 as NSEL, a.OOWNCODE ""Client Code"", a.FIBSACCT ""Client Name"" from ldfibs@cmldlink a,ldbo.tblclientuccdetail@cmldlink tblclientuccdetail,accountbank@cmldlink accountbank" & _
+            sql = "select 1 as NSEL, trim(a.OOWNCODE) ""Client Code"", a.FIBSACCT ""Client Name"" from ldfibs@cmldlink a,ldbo.tblclientuccdetail@cmldlink tblclientuccdetail,accountbank@cmldlink accountbank" & _
                   " where a.oowncode not in(select cowncode from tblldcldetails where cfirmnumber='" & Replace(Convert.ToString(leMultiFirmName.EditValue), "'", "''") & "' )" & _
                   "       and a.FirmNumber = '" & Replace(Convert.ToString(leFirmNumber.EditValue), "'", "''") & "'" & _
                   "       and a.firmnumber = tblclientuccdetail.cfirmnumber" & _
@@ -391,7 +393,11 @@ Public Class frmLDClientImport
                 grLDClientList.DataSource = dt
                 ' Rows arrive with NSEL 1. Ticking select-all, when it changes state, rebuilds
                 ' NSEL as Decimal 1 and updates the count label.
-                chkSelectAll.Checked = True
+                If chkSelectAll.Checked Then
+                    chkSelectAll_CheckedChanged(chkSelectAll, EventArgs.Empty)
+                Else
+                    chkSelectAll.Checked = True
+                End If
             Else
                 ZensatroShowMessage("No data found for selection criteria.", , MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                 grLDClientList.DataSource = Nothing
