@@ -84,7 +84,7 @@ Partial Public Class frmLDCustodianMaster
 
       ' Guards the row lookup below, which would fail on an empty table. Items 0, 1 and 2 follow
       ' the SELECT column order: FIRM_CD, FIRM_NAME, FIRM_NUMBER.
-      If dtCodeBasedFirmDetail.Rows.Count > 0 Then
+      If dtCodeBasedFirmDetail IsNot Nothing AndAlso dtCodeBasedFirmDetail.Rows.Count > 0 Then
         SetViewDetail(dtCodeBasedFirmDetail.Rows(dnFillDisplay.Position).Item(0).ToString, dtCodeBasedFirmDetail.Rows(dnFillDisplay.Position).Item(1).ToString, dtCodeBasedFirmDetail.Rows(dnFillDisplay.Position).Item(2).ToString)
       End If
 
