@@ -91,8 +91,8 @@ Partial Public Class frmLDCustodianMaster
             Else
                 If RSet.Rows.Count > 0 Then
                     ccboFirmnumber.Text = RSet.Rows(0)("LDFIRMNUMBER").ToString.Trim
-                    leexchange.EditValue = RSet.Rows(0)(CLDexchange_Code).ToString.Trim
-                    leexchange.Text = RSet.Rows(0)(CLDexchange_Code).ToString.Trim
+                    leexchange.EditValue = RSet.Rows(0)("LDFORCHANGE").ToString.Trim
+                    leexchange.Text = RSet.Rows(0)("LDFORCHANGE").ToString.Trim
 
                     ctxtparticipantcode.Text = RSet.Rows(0)("LDCUSTOPARTICIPANT_CODE").ToString.Trim
                     ctxtterminalcode.Text = RSet.Rows(0)("LDCUSTOTERMINALCODE").ToString.Trim
