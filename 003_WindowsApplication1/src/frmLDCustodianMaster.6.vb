@@ -474,6 +474,7 @@ Public Class frmLDCustodianMaster
                 ' the saved exchange and participant for redisplay.
                 mcexchange = ""
                 If mcUact <> "D" Then
+                    mcfirmno = ccboFirmnumber.Text.Split(","c)(0).Trim
                     mcexchange = leexchange.Text.ToString.Trim
                     mccustodian = ctxtparticipantcode.Text.ToString.Trim
                 End If
@@ -591,7 +592,6 @@ Public Class frmLDCustodianMaster
         Dim frmscripcli As frmCommonSearch
         Dim lcarray() As String
         Try
-            frmscripcli = New frmCommonSearch
             ' mcUact starts as Nothing, which VB compares equal to "", so the F2 lookup works only
             ' after an action has been set.
             If mcUact = "" Then
@@ -600,6 +600,7 @@ Public Class frmLDCustodianMaster
             If e.KeyCode = Keys.F2 Then
                 ' pHelpon is set before the dialog opens; frmSearch sets it back to "".
                 pHelpon = "LDSCRIPCLIENT"
+                frmscripcli = New frmCommonSearch
                 frmscripcli.Text = Me.Text
                 frmscripcli.pcScripFirm = ccboFirmnumber.Text
                 frmscripcli.ShowDialog(Me)
@@ -610,6 +611,7 @@ Public Class frmLDCustodianMaster
                     ctxtterminalcode.Text = lcarray(2).ToString
                     ctxtterminstitution.Text = lcarray(0).ToString
                 End If
+                frmscripcli.Dispose()
             End If
 
         Catch ex As System.Exception
@@ -780,7 +782,7 @@ Public Class frmLDCustodianMaster
         End Try
     End Sub
     ''' <summary>
-    ''' This check runs whenever the box loses focus, whatever mode the form is in.
+    ''' This check runs whenever the box loses focus while a record is being added.
     ''' </summary>
     Private Sub ctxtparticipantcode_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxtparticipantcode.Validating
         Dim lcQry As String
@@ -788,6 +790,7 @@ Public Class frmLDCustodianMaster
 
         Try
 
+            If mcUact <> "I" Then Exit Try
             lcQry = ""
             lcRtnValue = ""
             Dim loValidate As New clsValidate
@@ -806,6 +809,7 @@ Public Class frmLDCustodianMaster
             ' firms on this exchange.
             If lcRtnValue <> "" Then
                 XtraMessageBox.Show("Participant Code already Exist for this Firm and Exchange ", Me.Text)
+                e.Cancel = True
                 ctxtparticipantcode.Focus()
                 Exit Sub
             End If
