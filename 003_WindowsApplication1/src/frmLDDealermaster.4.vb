@@ -84,7 +84,7 @@ Partial Public Class frmLDDealermaster
             ' The save result is split on "^"; its second part becomes the firm number after the
             ' loop.
             mCatcode = Split(myobj, "^", Compare:=vbTextCompare)
-            If myobj.Substring(0, 2) <> "True" Then
+            If Not myobj.ToString.StartsWith("True", StringComparison.OrdinalIgnoreCase) Then
 
                 Dim userDialog As DialogResult = CcmMessageBox(myobj, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                 Return False
@@ -216,7 +216,7 @@ Partial Public Class frmLDDealermaster
         End If
         Dim mFocuseddr As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, "Code")
         Dim mDealerCode As String = ctxtDealerCode.Text
-        FindIndex(String.Format("firmnumber='{0}'", mDealerCode), mFocuseddr, False, True)
+        FindIndex(String.Format("firmnumber='{0}'", mFocuseddr), mDealerCode, False, True)
     End Sub
 
     Private Sub Me_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
