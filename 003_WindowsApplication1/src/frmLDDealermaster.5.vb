@@ -242,15 +242,15 @@ Partial Public Class frmLDDealermaster
     Private Sub txtEmailId_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtemailaddress.Validating, ctxtemailbcc.Validating, ctxtemailcc.Validating
 
         Try
-            ' This one fixed address skips the format check.
-            If sender.Text = "dealer@lanrivan.com" Then
+            ' This one fixed address, and an empty box, skip the format check.
+            If sender.Text = "dealer@lanrivan.com" Or sender.Text = "" Then
                 Return
             End If
 
             Dim lobjLDcomm As New LDcommonFunctions
             ' When the check fails, a message is shown and focus returns to whichever of the three
             ' e-mail boxes raised the event.
-            If lobjLDcomm.LD_EmailCheck(sender.Text.EmailId, False) = False Then
+            If lobjLDcomm.LD_EmailCheck(sender.Text, False) = False Then
                 Dim lDLgRes As System.Windows.Forms.DialogResult
 
                 lDLgRes = XtraMessageBox.Show("Invalid Email Id", "Email Validation - " & Me.Text, MessageBoxButtons.OK)
