@@ -26,9 +26,8 @@ Partial Public Class frmLDDebarredEntityMaster
     End Sub
     Private Sub grVwFirmNumber_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwFirmNumber.FocusedRowChanged
         Try
-            ' Negative handles, where no data row is focused, are skipped, and so is the first row
-            ' (handle 0).
-            If grVwFirmNumber.FocusedRowHandle > 0 Then
+            ' Negative handles, where no data row is focused, are skipped.
+            If grVwFirmNumber.FocusedRowHandle >= 0 Then
                 DisplayRecords(cTxtEntityName.Text, Nothing, Nothing)
                 If grVwFirmNumber.GetRowCellValue(grVwFirmNumber.FocusedRowHandle, "Select") = 1 Then
                     ' The grid row handle doubles as a row index into moAllFirm, so the grid must
@@ -101,9 +100,9 @@ Partial Public Class frmLDDebarredEntityMaster
                 ' it.
                 moLDCommonFunction.LD_ClearControls(Me)
                 DtStartDate.DateTime = Today.Date
-                ' The string is converted to a Date using the current culture's day and month
-                ' order.
-                DtEndDate.DateTime = "31/12/2999"
+                ' The end date is built from its parts, so it does not depend on the current
+                ' culture's day and month order.
+                DtEndDate.DateTime = New Date(2999, 12, 31)
                 TabbedControlGroup1.SelectedTabPageIndex = 0
             End If
         Catch ex As Exception
@@ -146,6 +145,7 @@ Partial Public Class frmLDDebarredEntityMaster
                 ' No entity name is passed here; the firm number goes in the third argument.
                 GetFirmNumberGrid(lcarrText(0), Nothing, lcarrText(1))
             End If
+            mofrmBrowse.Dispose()
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
