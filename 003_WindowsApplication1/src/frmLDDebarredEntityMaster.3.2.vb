@@ -216,12 +216,12 @@ Partial Public Class frmLDDebarredEntityMaster
                     End If
                 Next
                 dnFillDisplay.Enabled = True
-                ' Needs at least one row in moDataGrid. The keys are the search aliases, not the
-                ' table column names.
-                DisplayRecords(moDataGrid.Rows(0)("Debarred Code"), moDataGrid.Rows(0)("Firm Number"), moDataGrid.Rows(0)("Entity Name"))
+                ' The first row of moDataGrid is shown when it has any rows. The keys are the
+                ' search aliases, not the table column names.
+                If moDataGrid.Rows.Count > 0 Then DisplayRecords(moDataGrid.Rows(0)("Debarred Code"), moDataGrid.Rows(0)("Firm Number"), moDataGrid.Rows(0)("Entity Name"))
                 grVwFirmNumber.Columns("Select").OptionsColumn.AllowEdit = False
                 grVwFirmNumber.Columns("Firm").OptionsColumn.AllowEdit = False
-                GetFirmNumberGrid(moDataGrid.Rows(0)("Debarred Code"), Nothing, Nothing)
+                If moDataGrid.Rows.Count > 0 Then GetFirmNumberGrid(moDataGrid.Rows(0)("Debarred Code"), Nothing, Nothing)
                 grVwDebarredEntity.Focus()
             End If
         Catch ex As Exception
@@ -355,8 +355,8 @@ Partial Public Class frmLDDebarredEntityMaster
             ' The defaults are set after LD_EnableChange, so they stay in place for the next Add.
             DtStartDate.DateTime = Today.Date
             DtOrderDate.DateTime = Today.Date
-            ' CDate reads this text with the current culture, so it needs a day-first date format.
-            DtEndDate.DateTime = CDate("31/12/2999")
+            ' The end date defaults to 31 December 2999, independent of the regional date format.
+            DtEndDate.DateTime = New Date(2999, 12, 31)
 
         Catch ex As Exception
             CatchOperations(ex, Me)
