@@ -117,7 +117,7 @@ Partial Public Class frmLDDebarredEntityMaster
 
     Private Sub OnBrowseRecord() Handles Me.BrowseRecord
         Try
-            Dim frmBrowse As New FrmCommonBrowse
+            Using frmBrowse As New FrmCommonBrowse
             Dim cQuery As String = ""
             cQuery = objService.getLDDebarredEntity(gcCompanyCode, 4, "", "", "", "", "", gcUserName)
             frmBrowse.pcBrowFormCap = ""
@@ -126,8 +126,9 @@ Partial Public Class frmLDDebarredEntityMaster
             frmBrowse.pcBrowQuery = cQuery
             ' A multi-value return comes back as one string, which is split below.
             frmBrowse.mbmultivalue = True
-            Dim dlgResult As DialogResult = frmBrowse.ShowDialog(Me)
+            frmBrowse.StartPosition = FormStartPosition.Manual
             frmBrowse.Location = New Point(100, 200)
+            Dim dlgResult As DialogResult = frmBrowse.ShowDialog(Me)
             Dim aValues() As String = Split(frmBrowse.pcBrowRetString, "")
             dnFillDisplay.Position = frmBrowse.pnNetPosition
             grVwDebarredEntity.FocusedRowHandle = frmBrowse.pnNetPosition
@@ -137,6 +138,7 @@ Partial Public Class frmLDDebarredEntityMaster
                 LoadFirmNumbers(aValues(0), aValues(1), aValues(2))
                 LoadEntityDetails(aValues(0), Nothing, aValues(1))
             End If
+            End Using
         Catch ex As Exception
             ShowErrorMessage(ex, Me)
         End Try
