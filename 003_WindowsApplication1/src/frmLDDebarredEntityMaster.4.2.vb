@@ -295,7 +295,7 @@ Partial Public Class frmLDDebarredEntityMaster
 
     Private Sub CmbFirmNumber_Validating(sender As Object, e As CancelEventArgs) Handles CmbFirmNumber.Validating
         ' In any mode other than "R", the firm must be chosen before focus can leave.
-        If ((CmbFirmNumber.EditValue).ToString = "" And mcUserAction <> "R") Then
+        If (Convert.ToString(CmbFirmNumber.EditValue) = "" And mcUserAction <> "R") Then
             Call moccmToolTip.ShowToolTip(CmbFirmNumber, "Firm Cannot be left Empty", System.Drawing.SystemIcons.Exclamation.ToBitmap, ToolTipLocation.BottomLeft, True)
             e.Cancel = True
         End If
