@@ -159,12 +159,13 @@ Partial Public Class frmLDDebarredEntityMaster
                     End If
                 Next
                 dnFillDisplay.Enabled = True
-                ' Cancel always falls back to the first row of TabDebarredEntity. An empty table
-                ' makes this throw after the controls have already been cleared.
-                ShowDebarredEntity(CStr(TabDebarredEntity.Rows(0)("")), CStr(TabDebarredEntity.Rows(0)("")), CStr(TabDebarredEntity.Rows(0)("")))
+                ' Cancel falls back to the first row of TabDebarredEntity when the table has any
+                ' rows.
+                Dim HasRows As Boolean = TabDebarredEntity IsNot Nothing AndAlso TabDebarredEntity.Rows.Count > 0
+                If HasRows Then ShowDebarredEntity(CStr(TabDebarredEntity.Rows(0)("")), CStr(TabDebarredEntity.Rows(0)("")), CStr(TabDebarredEntity.Rows(0)("")))
                 grVwFirmNumber.Columns("").OptionsColumn.AllowEdit = False
                 grVwFirmNumber.Columns("").OptionsColumn.AllowEdit = False
-                LoadFirmNumbers(CStr(TabDebarredEntity.Rows(0)("")), Nothing, Nothing)
+                If HasRows Then LoadFirmNumbers(CStr(TabDebarredEntity.Rows(0)("")), Nothing, Nothing)
                 grConDebbaredEntity.Enabled = True
                 grVwDebarredEntity.Focus()
             End If
