@@ -102,7 +102,7 @@ Partial Public Class frmLDDebarredEntityMaster
     ''' </summary>
     Private Sub GetProcedure()
         Try
-            If mcUserAction = "I" Then
+            If mcUserAction <> "D" Then
                 WaitForm.Instance("Saving...", Me) = True
             Else
                 WaitForm.Instance("Deleting...", Me) = True
@@ -198,7 +198,7 @@ Partial Public Class frmLDDebarredEntityMaster
             ' Which record is reloaded depends on the action just run. An update also returns the
             ' navigator to mncount.
             If mcUserAction = "D" Then
-                DisplayRecords(CStr(moDataTable.Rows(0).Item("cdebarredcode")), CStr(moDataTable.Rows(mncount).Item("cfirmnumber")), CStr(moDataTable.Rows(mncount).Item("caccountname")))
+                DisplayRecords(CStr(moDataTable.Rows(mncount).Item("cdebarredcode")), CStr(moDataTable.Rows(mncount).Item("cfirmnumber")), CStr(moDataTable.Rows(mncount).Item("caccountname")))
             ElseIf mcUserAction = "U" Then
                 DisplayRecords("", "", Me.cTxtEntityName.Text)
                 Me.dnFillDisplay.Position = mncount
