@@ -44,7 +44,7 @@ Partial Public Class frmLDDebarredEntityMaster
             WaitForm.Instance.bIsDialogVisible = False
             DtStartDate.DateTime = Today.Date
             DtOrderDate.DateTime = Today.Date
-            DtEndDate.DateTime = "31/12/9999"
+            DtEndDate.DateTime = New Date(9999, 12, 31)
 
         Catch ex As Exception
             Call pExceptionHandel(ex, Me)
