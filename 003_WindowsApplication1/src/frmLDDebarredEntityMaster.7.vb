@@ -208,7 +208,7 @@ Partial Public Class frmLDDebarredEntityMaster
 
             ' The reload depends on the mode, so it must run before the mode is reset below.
             If ce11ddfed8d24ebe48d0663808d096626 = langSystem(5395) Then
-                c05286cee7fd89e5da4619d55b4b2193c(c0ebbfc86111978cdc266fad584273e6d.Rows(0).Item(langSystem(5396)), c0ebbfc86111978cdc266fad584273e6d.Rows(cf06d0da4a2be68b99a78ee5b60f49339).Item(langSystem(5397)), c0ebbfc86111978cdc266fad584273e6d.Rows(cf06d0da4a2be68b99a78ee5b60f49339).Item(langSystem(5398)))
+                c05286cee7fd89e5da4619d55b4b2193c(c0ebbfc86111978cdc266fad584273e6d.Rows(cf06d0da4a2be68b99a78ee5b60f49339).Item(langSystem(5396)), c0ebbfc86111978cdc266fad584273e6d.Rows(cf06d0da4a2be68b99a78ee5b60f49339).Item(langSystem(5397)), c0ebbfc86111978cdc266fad584273e6d.Rows(cf06d0da4a2be68b99a78ee5b60f49339).Item(langSystem(5398)))
             ElseIf ce11ddfed8d24ebe48d0663808d096626 = langSystem(32) Then
 
                 c05286cee7fd89e5da4619d55b4b2193c("", "", cTxtEntityName.Text)
