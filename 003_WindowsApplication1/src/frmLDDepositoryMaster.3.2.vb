@@ -72,9 +72,12 @@ Partial Public Class frmLDDepositoryMaster
             FillGridDetails()
 
             If mcUserAction = "D" Then
-                ' After a delete, the first navigator row is shown. If no rows are left, Rows(0)
-                ' throws and the Catch block takes over.
-                DisplayRecords(moDataTable.Rows(0).Item("CINTERNALCODE"), moDataTable.Rows(0).Item("cfirmnumber"))
+                ' After a delete, the first navigator row is shown. If no rows are left, no record
+                ' is shown.
+                If moDataTable.Rows.Count > 0 Then
+                    GetFirmNumberGrid(moDataTable.Rows(0).Item("CINTERNALCODE"), moDataTable.Rows(0).Item("cfirmnumber"))
+                    DisplayRecords(moDataTable.Rows(0).Item("CINTERNALCODE"), moDataTable.Rows(0).Item("cfirmnumber"))
+                End If
             ElseIf mcUserAction = "U" Then
                 DisplayRecords(moDataTable.Rows(dnFillDisplay.Position).Item("CINTERNALCODE"), moDataTable.Rows(dnFillDisplay.Position).Item("cfirmnumber"))
             ElseIf mcUserAction = "I" Then
@@ -170,27 +173,26 @@ Partial Public Class frmLDDepositoryMaster
                         ' moFirmNumber, and moInternalCode set below, are what the next update or
                         ' delete sends, so they must come from the record being shown.
                         moFirmNumber = dt.Rows(0).Item("cfirmnumber").ToString.Trim
-                        ' A late-bound Trim on a null column value throws, and the fields not yet
-                        ' filled keep their old contents.
-                        cCtxtDpName.Text = dt.Rows(0).Item("Depository Name").Trim
+                        ' A null column value is shown as an empty field.
+                        cCtxtDpName.Text = dt.Rows(0).Item("Depository Name").ToString.Trim
                         cTxtDpCode.Text = ""
-                        cTxtDpCode.Text = dt.Rows(0).Item("DP Code").Trim
-                        cCboDepository.Text = dt.Rows(0).Item("Depository").Trim
-                        cTxtContactPerson1.Text = dt.Rows(0).Item("ContactPerson1").Trim
-                        cTxtContactPerson2.Text = dt.Rows(0).Item("ContactPerson2").Trim
-                        cTxtAddress1.Text = dt.Rows(0).Item("Address1").Trim
-                        cTxtAddress2.Text = dt.Rows(0).Item("Address2").Trim
-                        ctxtAddress3.Text = dt.Rows(0).Item("Address3").Trim
-                        LeCity.Text = dt.Rows(0).Item("City").Trim
+                        cTxtDpCode.Text = dt.Rows(0).Item("DP Code").ToString.Trim
+                        cCboDepository.Text = dt.Rows(0).Item("Depository").ToString.Trim
+                        cTxtContactPerson1.Text = dt.Rows(0).Item("ContactPerson1").ToString.Trim
+                        cTxtContactPerson2.Text = dt.Rows(0).Item("ContactPerson2").ToString.Trim
+                        cTxtAddress1.Text = dt.Rows(0).Item("Address1").ToString.Trim
+                        cTxtAddress2.Text = dt.Rows(0).Item("Address2").ToString.Trim
+                        ctxtAddress3.Text = dt.Rows(0).Item("Address3").ToString.Trim
+                        LeCity.Text = dt.Rows(0).Item("City").ToString.Trim
                         ' NPINCODE is numeric, so it is assigned without Trim.
                         cTxtPinCode.Text = dt.Rows(0).Item("Pincode")
-                        LeState.Text = dt.Rows(0).Item("State").Trim
-                        cTxtTelephoneNo1.Text = dt.Rows(0).Item("Office Telephone 1").Trim
-                        cTxtTelPhoneNo2.Text = dt.Rows(0).Item("Office Telephone 2").Trim
-                        cTxtTelPhoneNo3.Text = dt.Rows(0).Item("Office Telephone 3").Trim
-                        cTxtFAX.Text = dt.Rows(0).Item("Fax").Trim
-                        cTxtMobileNo.Text = dt.Rows(0).Item("Mobile").Trim
-                        cTxtPagerNo.Text = dt.Rows(0).Item("Pager").Trim
+                        LeState.Text = dt.Rows(0).Item("State").ToString.Trim
+                        cTxtTelephoneNo1.Text = dt.Rows(0).Item("Office Telephone 1").ToString.Trim
+                        cTxtTelPhoneNo2.Text = dt.Rows(0).Item("Office Telephone 2").ToString.Trim
+                        cTxtTelPhoneNo3.Text = dt.Rows(0).Item("Office Telephone 3").ToString.Trim
+                        cTxtFAX.Text = dt.Rows(0).Item("Fax").ToString.Trim
+                        cTxtMobileNo.Text = dt.Rows(0).Item("Mobile").ToString.Trim
+                        cTxtPagerNo.Text = dt.Rows(0).Item("Pager").ToString.Trim
                         moInternalCode = dt.Rows(0).Item("CINTERNALCODE")
                     End If
                 End If
