@@ -211,6 +211,7 @@ Partial Public Class frmLDDepositoryMaster
                 GetFirmNumberGrid(laValue(2), laValue(0))
             End If
             dnFillDisplay.Position = loSearch.pnNetPosition
+            loSearch.Dispose()
         Catch ex As Exception
             Call CatchOperations(ex, Me)
         End Try
@@ -220,6 +221,7 @@ Partial Public Class frmLDDepositoryMaster
         Dim lcTag As String
         Dim laparam As ArrayList
         Dim lnRowCount As Integer
+        Dim lcShownCode As String = ""
 
         ' The confirmation sits outside the Try. Each validation exit below leaves the form in its
         ' current edit state so the user can correct the field.
@@ -329,14 +331,19 @@ Partial Public Class frmLDDepositoryMaster
                 FillGridDetails()
                 If mcUserAction = "D" Then
                     ' After a delete, the first record is shown. If the delete leaves the table
-                    ' empty, Rows(0) throws and the error goes to CatchOperations.
-                    DisplayRecords(moDataTable.Rows(0)("CINTERNALCODE"), moDataTable.Rows(0)("cfirmnumber"))
+                    ' empty, no record is shown.
+                    If moDataTable.Rows.Count > 0 Then
+                        DisplayRecords(moDataTable.Rows(0)("CINTERNALCODE"), moDataTable.Rows(0)("cfirmnumber"))
+                        lcShownCode = moDataTable.Rows(0)("CINTERNALCODE").ToString
+                    End If
                 ElseIf mcUserAction = "U" Then
                     ' After an update, the view returns to the row stored in mnCount.
                     DisplayRecords(moDataTable.Rows(mnCount)("CINTERNALCODE"), moDataTable.Rows(mnCount)("cfirmnumber"))
+                    lcShownCode = moDataTable.Rows(mnCount)("CINTERNALCODE").ToString
                     dnFillDisplay.Position = mnCount
                 ElseIf mcUserAction = "I" Then
                     DisplayRecords(ctxtInternalCode.Text, CmbFirmName.EditValue)
+                    lcShownCode = ctxtInternalCode.Text
                     CmbFirmName.Text = moDTFirmNumber.Rows(0)("Firm").ToString
                 End If
 
@@ -348,7 +355,9 @@ Partial Public Class frmLDDepositoryMaster
                 ' its own action.
                 mcUserAction = "R"
 
-                GetFirmNumberGrid(moDataTable.Rows(0)("CINTERNALCODE").ToString, Nothing)
+                If lcShownCode <> "" Then
+                    GetFirmNumberGrid(lcShownCode, Nothing)
+                End If
                 grVwFirmName.OptionsBehavior.Editable = False
             Catch ex As Exception
                 Call CatchOperations(ex, Me)
@@ -392,8 +401,10 @@ Partial Public Class frmLDDepositoryMaster
 
             grConFirmName.DataSource = Nothing
             GetAllFirmNumber()
-            ' Load reads Rows(0), so the screen expects at least one depository record to exist.
-            GetFirmNumberGrid(moDataTable.Rows(0)("CINTERNALCODE"), Nothing)
+            ' Load reads Rows(0) only when at least one depository record exists.
+            If moDataTable.Rows.Count > 0 Then
+                GetFirmNumberGrid(moDataTable.Rows(0)("CINTERNALCODE"), Nothing)
+            End If
             FillGridDetails()
             GetState()
 
