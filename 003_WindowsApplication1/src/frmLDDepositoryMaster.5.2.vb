@@ -65,7 +65,7 @@ Partial Public Class frmLDDepositoryMaster
             Dim lcEmployee As String
             Dim lnFocusRow As Integer
             If grVwDepositoryDetail.FocusedRowHandle >= 0 Then
-                lnFocusRow = grVwDepositoryDetail.GetFocusedDataSourceRowIndex
+                lnFocusRow = grVwDepositoryDetail.FocusedRowHandle
                 lcInwardKey = grVwDepositoryDetail.GetRowCellValue(lnFocusRow, "CINTERNALCODE")
                 lcEmployee = grVwDepositoryDetail.GetRowCellValue(lnFocusRow, "CFIRMNUMBER")
                 Call DisplayRecords(lcInwardKey, lcEmployee)
@@ -101,7 +101,7 @@ Partial Public Class frmLDDepositoryMaster
             End If
             If mnCount >= 0 And mnCount < moDataTable.Rows.Count Then
                 Call DisplayRecords(moDataTable.Rows(mnCount)("CINTERNALCODE"), moDataTable.Rows(mnCount)("cfirmnumber"))
-                grVwDepositoryDetail.FocusedRowHandle = mnCount
+                grVwDepositoryDetail.FocusedRowHandle = grVwDepositoryDetail.GetRowHandle(mnCount)
                 GetFirmNumberGrid(moDataTable.Rows(mnCount)("CINTERNALCODE"), Nothing)
             End If
         Catch ex As Exception
@@ -171,7 +171,7 @@ Partial Public Class frmLDDepositoryMaster
                     e.Cancel = True
                 Else
                     If cCboDepository.Text = "NSDL" Then
-                        If cTxtDpCode.Text.ToString.Substring(0, 2) <> "IN" Then
+                        If cTxtDpCode.Text.Length < 2 OrElse cTxtDpCode.Text.ToString.Substring(0, 2) <> "IN" Then
                             moccmToolTip.ShowToolTip(cTxtDpCode, "Dp Code Should Start with 'IN' ", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftBottom, True)
                             e.Cancel = True
                         End If
