@@ -48,6 +48,7 @@ Partial Public Class frmLDDepositoryMaster
                 FillCategoryGrid(sArray(1), sArray(0))
             End If
             dnFillDisplay.Position = pcSearchForm.pnNetPosition
+            pcSearchForm.Dispose()
 
         Catch ex As Exception
             ShowError(ex, Me)
@@ -155,13 +156,16 @@ Partial Public Class frmLDDepositoryMaster
             ' After saving, the record shown depends on the action: the first row, the current row
             ' with the navigator moved back to it, or the record for the internal code and firm
             ' just entered.
+            Dim lcShownCode As String = dtDepositoryMast.Rows(0)(GetString(5260457)).ToString
             If pcDataAction = GetString(68899) Then
                 FillMasterFields(CStr(dtDepositoryMast.Rows(0)(GetString(5260457))), CStr(dtDepositoryMast.Rows(0)(GetString(808375))))
             ElseIf pcDataAction = GetString(149407) Then
                 FillMasterFields(CStr(dtDepositoryMast.Rows(pnCurrentRow)(GetString(5260457))), CStr(dtDepositoryMast.Rows(pnCurrentRow)(GetString(808375))))
                 dnFillDisplay.Position = pnCurrentRow
+                lcShownCode = CStr(dtDepositoryMast.Rows(pnCurrentRow)(GetString(5260457)))
             ElseIf pcDataAction = GetString(135876) Then
                 FillMasterFields(ctxtInternalCode.Text, CmbFirmName.EditValue)
+                lcShownCode = ctxtInternalCode.Text
                 CmbFirmName.Text = dtFirmName.Rows(0)(GetString(968118)).ToString
             End If
             LD_EnableDisableToolBar(LDBarManager, GetString(71280))
@@ -171,9 +175,10 @@ Partial Public Class frmLDDepositoryMaster
             ' The action is set back to GetString(68896) and the firm grid is made read-only, so
             ' further edits need a new toolbar action.
             pcDataAction = GetString(68896)
-            FillCategoryGrid(dtDepositoryMast.Rows(0)(GetString(5260457)).ToString)
+            FillCategoryGrid(lcShownCode)
             grVwFirmName.OptionsBehavior.Editable = False
         Catch ex As Exception
+            WaitForm.Instance(GetString(1213146), Nothing) = False
             ShowError(ex, Me)
         End Try
     End Sub
