@@ -1119,8 +1119,8 @@ Partial Class frmLDDepositoryMaster
         Me.cTxtPinCode.Properties.AppearanceReadOnly.Options.UseBackColor = True
         Me.cTxtPinCode.Properties.AppearanceReadOnly.Options.UseFont = True
         Me.cTxtPinCode.Properties.AppearanceReadOnly.Options.UseForeColor = True
-        Me.cTxtPinCode.Properties.Mask.EditMask = "[a-z]{2} [1-9] \d{6}"
-        Me.cTxtPinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Simple
+        Me.cTxtPinCode.Properties.Mask.EditMask = "[0-9]*"
+        Me.cTxtPinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.cTxtPinCode.Properties.MaxLength = 6
         Me.cTxtPinCode.Size = New System.Drawing.Size(120, 24)
         Me.cTxtPinCode.StyleController = Me.LayoutControl1
