@@ -48,7 +48,7 @@ Partial Public Class frmLDDepositoryMaster
         Try
             ' A negative handle is not a data row, so there is nothing to load.
             If grVwDepositoryDetail.FocusedRowHandle < 0 Then Exit Sub
-            Dim row As Integer = grVwDepositoryDetail.GetFocusedDataSourceRowIndex()
+            Dim row As Integer = grVwDepositoryDetail.FocusedRowHandle
             Dim depoVal As String = grVwDepositoryDetail.GetRowCellValue(row, "iDepository")
             Dim dpCode As String = grVwDepositoryDetail.GetRowCellValue(row, "iDPCode")
             GetDepositoryInfo(depoVal, dpCode)
@@ -192,7 +192,7 @@ Partial Public Class frmLDDepositoryMaster
 
     Private Sub grVwFirmName_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwFirmName.FocusedRowChanged
         Try
-            If grVwFirmName.FocusedRowHandle > 0 Then
+            If grVwFirmName.FocusedRowHandle >= 0 Then
                 If ctxtInternalCode.Text <> "" Then GetDepositoryInfo(ctxtInternalCode.Text, grVwFirmName.GetFocusedRowCellValue("iDPCode"))
                 If grVwFirmName.GetRowCellValue(grVwFirmName.FocusedRowHandle, "isFirmNameSelected") = 1 Then
                     ' This relies on the grid rows being in the same order as dtcboFirmName,
@@ -276,13 +276,13 @@ Partial Public Class frmLDDepositoryMaster
         ' depositories the letters are optional.
         If cCboDepository.Text = "CDSL" Then
             cTxtDpCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
-            cTxtDpCode.Properties.Mask.EditMask = "[A-z]{2}[0-9]{0,46}"
+            cTxtDpCode.Properties.Mask.EditMask = "[A-Za-z]{2}[0-9]{0,46}"
             ' For CDSL the rule set is looked up under "DpCode" rather than this control's own
             ' name.
             items = objClsValidate.Validate(Me, e.KeyChar, "DpCode", "KeyPress", False)
         Else
             cTxtDpCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
-            cTxtDpCode.Properties.Mask.EditMask = "[A-z]{0,2}[0-9]{0,46}"
+            cTxtDpCode.Properties.Mask.EditMask = "[A-Za-z]{0,2}[0-9]{0,46}"
             items = objClsValidate.Validate(Me, e.KeyChar, sender.Name.ToString, "KeyPress", False)
         End If
         ' Validate returns its answer as text. A value that CBool cannot convert throws, and then
