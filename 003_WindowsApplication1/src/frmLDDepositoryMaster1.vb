@@ -282,7 +282,7 @@ Partial Public Class frmLDDepositoryMaster
                 GC.SuppressFinalize(Me)
                 Me.Dispose(True)
                 gcConn.gcConn.Close()
-                Me.Close()
+                MyBase.Close()
             End If
         Catch ex As Exception
             DoShowExpception(ex, Me)
