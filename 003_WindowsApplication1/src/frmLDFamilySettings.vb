@@ -20,7 +20,7 @@ Partial Public Class frmLdFamilysetting
         Try
             If Me.mstrFormCode = "" Then
             Else
-                Dim frmSearch As New frmCommonSearch
+                Using frmSearch As New frmCommonSearch
                 If e.KeyCode = Keys.F2 Then
                     Dim strSql As String = String.Empty
                     ' Query 22 is built for the firm selected in leldfirmname. Handlers 2 to 4
@@ -59,6 +59,7 @@ Partial Public Class frmLdFamilysetting
                     ' Focus goes back to the grid so editing continues from the same cell.
                     Dim blnfoucusset As Boolean = Me.grVwldsubbrk1and2.Focus
                 End If
+                End Using
                 If Me.mstrFormCode = "" Then Exit Sub
             End If
         Catch ex As Exception
@@ -72,7 +73,7 @@ Partial Public Class frmLdFamilysetting
         Try
             If Me.mstrFormCode = "" Then
             Else
-                Dim frmSearch As New frmCommonSearch
+                Using frmSearch As New frmCommonSearch
                 If e.KeyCode = Keys.F2 Then
                     Dim strSql As String = String.Empty
                     strSql = clsbusLdfamilysetting.getLDFamilysetting(gstrConnectionString, 23, "", Me.leldfirmname.EditValue, "", "", "", "", "", "", gstrSQLServer)
@@ -96,6 +97,7 @@ Partial Public Class frmLdFamilysetting
                     Me.grVwldsubbrk1and2.SetRowCellValue(Me.grVwldsubbrk1and2.FocusedRowHandle, Me.grVwldsubbrk1and2.FocusedColumn.FieldName, strResult)
                     Dim blnFoucusset As Boolean = Me.grVwldsubbrk1and2.Focus
                 End If
+                End Using
                 If Me.mstrFormCode = "" Then Exit Sub
             End If
         Catch ex As Exception
@@ -108,7 +110,7 @@ Partial Public Class frmLdFamilysetting
             ' Unlike the other three handlers, this one returns before creating the search form
             ' when no form code is set.
             If Me.mstrFormCode = "" Then Exit Sub
-            Dim frmsearch As New frmCommonSearch
+            Using frmsearch As New frmCommonSearch
             If e.KeyCode = Keys.F2 Then
                 Dim strsql As String = String.Empty
                 strsql = clsbusLdfamilysetting.getLDFamilysetting(gstrConnectionString, 24, "", Me.leldfirmname.EditValue, "", "", "", "", "", "", gstrSQLServer)
@@ -134,6 +136,7 @@ Partial Public Class frmLdFamilysetting
                 Me.grVwldsubbrk3and4.SetRowCellValue(Me.grVwldsubbrk3and4.FocusedRowHandle, Me.grVwldsubbrk3and4.FocusedColumn.FieldName, strresult)
                 Dim blnfocusset As Boolean = Me.grVwldsubbrk3and4.Focus
             End If
+            End Using
             If Me.mstrFormCode = "" Then Exit Sub
         Catch ex As Exception
             Fill_ErrorLog(ex, Me)
@@ -144,7 +147,7 @@ Partial Public Class frmLdFamilysetting
         Try
             If Me.mstrFormCode = "" Then
             Else
-                Dim frmSearch As New frmCommonSearch
+                Using frmSearch As New frmCommonSearch
                 If e.KeyCode = Keys.F2 Then
                     Dim strSql As String = String.Empty
                     strSql = clsbusLdfamilysetting.getLDFamilysetting(gstrConnectionString, 25, "", Me.leldfirmname.EditValue, "", "", "", "", "", "", gstrSQLServer)
@@ -168,6 +171,7 @@ Partial Public Class frmLdFamilysetting
                     Me.grVwldsubbrk3and4.SetRowCellValue(Me.grVwldsubbrk3and4.FocusedRowHandle, Me.grVwldsubbrk3and4.FocusedColumn.FieldName, strResult)
                     Me.grVwldsubbrk3and4.Focus()
                 End If
+                End Using
                 If Me.mstrFormCode = "" Then Exit Sub
             End If
         Catch ex As Exception
