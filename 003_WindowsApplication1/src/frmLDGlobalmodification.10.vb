@@ -306,6 +306,7 @@ Partial Public Class frmLDGlobalmodification
                 .CheckFileExists = False
                 .CheckPathExists = True
                 Dim result As System.Windows.Forms.DialogResult = .ShowDialog()
+                If result <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             End With
 
             ' An empty name ends the handler before anything is copied. In that case the file
