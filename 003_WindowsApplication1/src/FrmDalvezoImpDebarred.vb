@@ -113,7 +113,7 @@ Partial Class FrmDalvezoImpDebarred
 
             Ftptransfer(gcLocalOutPutFolder, mcfile)
 
-            If Ftp_Transfer(XmlFileInfo.FullName, gcHostname, Nothing, Nothing, gcFTPportnumber, "DOCUMENT") = False Then
+            If Ftp_Transfer(XmlFileInfo.FullName, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") = False Then
                 ZensatroShowMessage("Unable to transfer Xml file through ftp.", Nothing, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information, Me)
                 Return
             End If

@@ -269,7 +269,7 @@ Partial Public Class FrmDalvezoImporting
                         respFilePath = respFilePath.Replace("\\", "\")
                     End If
                     Logger.WriteLog(LogCategory.Inf, " DownloadRespFile Response file path :- " & respFilePath)
-                    If Not (Ftp_Download(respFilePath, Nothing, Nothing, Nothing, gcFTPportnumber, "DOCUMENT", True)) Then
+                    If Not (Ftp_Download(respFilePath, Nothing, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT", True)) Then
                         ZensatroShowMessage("Unable to save Response File .",, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                     End If
                     ' Runs even when the download failed; LoadFileInBrowser leaves the browser
@@ -302,9 +302,9 @@ Partial Public Class FrmDalvezoImporting
             ' sending the fixed zip from the application folder instead of the XML file. The
             ' import then goes on to the procedure call below.
             If Not (ConfigurationManager.AppSettings("ImageZipTransfer") Is Nothing) Then
-                Ftp_Transfer(System.AppDomain.CurrentDomain.BaseDirectory & "MAG_164_15_Form.zip", gcHostname, Nothing, Nothing, gcFTPportnumber, "DOCUMENT")
+                Ftp_Transfer(System.AppDomain.CurrentDomain.BaseDirectory & "MAG_164_15_Form.zip", gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT")
             Else
-                If (Not Ftp_Transfer(XmlFileInfo.FullName, gcHostname, Nothing, Nothing, gcFTPportnumber, "DOCUMENT")) Then
+                If (Not Ftp_Transfer(XmlFileInfo.FullName, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT")) Then
                     WaitForm.Instance("Loading...") = False
                     ZensatroShowMessage("Unable to transfer Xml file through ftp.",, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                     Exit Sub

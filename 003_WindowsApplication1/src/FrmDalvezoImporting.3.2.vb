@@ -317,7 +317,7 @@ Partial Public Class FrmDalvezoImporting
                 For Each lcFilePath As String In filePaths
                     ' Stops at the first failed transfer. Files already sent stay on the server,
                     ' and the import procedure is not called.
-                    If Not Ftp_Transfer(lcFilePath, gcHostname, Nothing, Nothing, gcFTPportnumber, "DOCUMENT") Then
+                    If Not Ftp_Transfer(lcFilePath, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") Then
                         ZensatroShowMessage("Unable to transfer file through ftp.", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
                         Return
                     End If

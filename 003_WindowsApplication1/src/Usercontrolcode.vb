@@ -75,7 +75,7 @@ Public Class XMLOperation
             FileHandle = Nothing
             ' The upload result becomes the return value. A port setting that is not numeric makes
             ' CInt throw, which ends in the Catch and returns False.
-            Return Ftp_Transfer(_FileName, pcDirectoryUri, Nothing, Nothing, CInt(gcFTPportnumber), Nothing)
+            Return Ftp_Transfer(_FileName, pcDirectoryUri, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), Nothing)
         Catch ex As Exception
             CatchOperations(ex, Nothing)
             Return False

@@ -1063,7 +1063,7 @@ Public Class frmCKYCResponseFile
                     ' Save and Transmit.
                     lcCKYCfilename = lFileName
 
-                    If Not Ftp_Transfer(pcSourceFile, gcHostname, Nothing, Nothing, gcFTPportnumber, "DOCUMENT") Then
+                    If Not Ftp_Transfer(pcSourceFile, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") Then
                         ZensatroShowMessage("Unable to transfer file through ftp.", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
                         Exit Sub
                     End If

@@ -276,7 +276,7 @@ Partial Public Class frmClmastModification
                 Dim lczipfilename As String = gcLocalOutPutFolder + "/DOCUMENT/" & uploadfilename & ".zip"
 
                 Call DoZipDir(lcFileName, lczipfilename, uploadfilename)
-                If Ftp_Transfer(gcLocalOutPutFolder + "/DOCUMENT/" & uploadfilename & ".zip", gcHostname, Nothing, Nothing, gcFTPportnumber, "DOCUMENT") = False Then
+                If Ftp_Transfer(gcLocalOutPutFolder + "/DOCUMENT/" & uploadfilename & ".zip", gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") = False Then
                     MessageBox.Show("Unable to transfer file through ftp.")
                     Exit Function
                 End If
@@ -369,7 +369,7 @@ Partial Public Class frmClmastModification
                     Dim lczipfilename As String = gcLocalOutPutFolder + "/DOCUMENT/" & uploadfilename & ".zip"
 
                     Call DoZipDir(lcFileName, lczipfilename, uploadfilename)
-                    If Ftp_Transfer(gcLocalOutPutFolder + "/DOCUMENT/" & uploadfilename & ".zip", gcHostname, Nothing, Nothing, gcFTPportnumber, "DOCUMENT") = False Then
+                    If Ftp_Transfer(gcLocalOutPutFolder + "/DOCUMENT/" & uploadfilename & ".zip", gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") = False Then
                         MessageBox.Show("Unable to transfer file through ftp.")
                         Exit Function
                     End If

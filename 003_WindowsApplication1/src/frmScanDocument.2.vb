@@ -257,7 +257,7 @@ Public Class frmScanDocument
             obar.AddToArchive(lczipfile, SearchFolder, Archive.ArchiveAction.Add, Archive.OverWrite.IfNewer, CompressionLevel.Optimal)
             ' The zip must reach the server before the procedure registers it. If FTP fails,
             ' nothing is written to the database and the local TIFF and zip stay where they are.
-            If Not Ftp_Transfer(lczipfile, gcHostname, Nothing, Nothing, gcFTPportnumber, "DOCUMENT") Then
+            If Not Ftp_Transfer(lczipfile, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") Then
                 MessageBox.Show("Unable to transfer file through ftp.")
                 Exit Sub
             End If

@@ -312,7 +312,7 @@ Partial Public Class frmUploadDocuments
                     Exit Sub
                 End If
             Else
-                If Not Ftp_Transfer(lcFilepath, gcHostname, Nothing, Nothing, gcFTPportnumber, "DOCUMENT") Then
+                If Not Ftp_Transfer(lcFilepath, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") Then
                     MessageBox.Show("Unable to transfer file through ftp.")
                     Exit Sub
                 End If

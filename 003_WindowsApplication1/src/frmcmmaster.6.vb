@@ -436,7 +436,7 @@ Partial Public Class frmCmMaster
                         ' The file goes to the FTP host before the database call. A failed
                         ' transfer leaves the table unchanged, while a procedure failure after a
                         ' good transfer leaves the file on the server.
-                        If Not Ftp_Transfer(btnLoadDoc.Text, gcHostname, Nothing, Nothing, gcFTPportnumber, "DOCUMENT") Then
+                        If Not Ftp_Transfer(btnLoadDoc.Text, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") Then
                             MessageBox.Show("Unable to transfer file through ftp.")
                             Exit Sub
                         End If

@@ -119,7 +119,7 @@ Partial Public Class frmscansignatureNew
                     ' The authorisation file is sent before the image. A False result ends the
                     ' import without a message here.
                     If Ftptransfer(gcLocalOutPutFolder, lcAuthFileName) = False Then Exit Sub
-                    If Ftp_Transfer(lcFilePathSign, gcHostname, Nothing, Nothing, CInt(gcFTPportnumber), "Sign/NSDL/bo") = False Then
+                    If Ftp_Transfer(lcFilePathSign, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "Sign/NSDL/bo") = False Then
                         MessageBox.Show("Unable to transfer file through ftp.") : Exit Sub
                     End If
                     With argrNsdl
@@ -166,7 +166,7 @@ Partial Public Class frmscansignatureNew
                     ' gives "...\Sign\CDSL\BO\b12341.tif".
                     lcFilePathSign = gcLocalOutPutFolder & "\Sign\CDSL\BO\b" & (mcSignFileName)
                     ' For CDSL the image is uploaded before either procedure is called.
-                    If Ftp_Transfer(lcFilePathSign, gcHostname, Nothing, Nothing, CInt(gcFTPportnumber), "Sign/CDSL/BO") = False Then
+                    If Ftp_Transfer(lcFilePathSign, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "Sign/CDSL/BO") = False Then
                         MessageBox.Show("Unable to transfer file through ftp.") : Exit Sub
                     End If
                     Dim argrNsdl As New ArrayList
@@ -250,7 +250,7 @@ Partial Public Class frmscansignatureNew
                     Dim strarray() = Split(lcReturnStr, "~", , CompareMethod.Text)
                     If lcReturnStr.Substring(0, 2) <> "99" Then XtraMessageBox.Show(strarray(0).Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK) : Exit Sub
                     XtraMessageBox.Show(lcReturnStr.Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK)
-                    If Ftp_Transfer(lcFilePathSign, gcHostname, Nothing, Nothing, CInt(gcFTPportnumber), "Sign/LD") = False Then
+                    If Ftp_Transfer(lcFilePathSign, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "Sign/LD") = False Then
                         MessageBox.Show("Unable to transfer file through ftp.") : Exit Sub
                     End If
                     ArGrLd = Nothing
