@@ -472,7 +472,7 @@ Public Class LDconnection
                     p_ErrorMessage &= "Maximum Number of Session Licenses Exceeded"
                 ElseIf .Number = 1005 Then    'Password not given in connect string
                     p_ErrorMessage &= "Password has not been entered"
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage &= "Oracle Shutdown is in Progress. Try after Some time"
                 ElseIf .Number = 1017 Then
                     p_ErrorMessage &= "Invalid Username/Password"

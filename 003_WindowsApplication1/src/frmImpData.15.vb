@@ -115,7 +115,7 @@ Partial Public Class frmImpData
                     p_ErrorMessage = p_ErrorMessage & gsMsg_SrvNotAvail
                 ElseIf .Number = 1005 Then
                     p_ErrorMessage = p_ErrorMessage & gsMsg_MandUsern
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage = p_ErrorMessage & gsMsg_InsufPriv
                 ElseIf .Number = 1017 Then
                     p_ErrorMessage = p_ErrorMessage & gsMsg_InvalLogin
@@ -192,7 +192,7 @@ Partial Public Class frmImpData
                     p_ErrorMessage = p_ErrorMessage & gsMsg_SrvNotAvail
                 ElseIf .Number = 1005 Then
                     p_ErrorMessage = p_ErrorMessage & gsMsg_MandUsern
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage = p_ErrorMessage & gsMsg_InsufPriv
                 ElseIf .Number = 1017 Then
                     p_ErrorMessage = p_ErrorMessage & gsMsg_InvalLogin
@@ -265,7 +265,7 @@ Partial Public Class frmImpData
                     p_ErrorMessage = p_ErrorMessage & gsMsg_SrvNotAvail
                 ElseIf .Number = 1005 Then
                     p_ErrorMessage = p_ErrorMessage & gsMsg_MandUsern
-                ElseIf .Number = 1014 Or .ErrorCode = 1090 Then
+                ElseIf .Number = 1014 Or .Number = 1090 Then
                     p_ErrorMessage = p_ErrorMessage & gsMsg_InsufPriv
                 ElseIf .Number = 1017 Then
                     p_ErrorMessage = p_ErrorMessage & gsMsg_InvalLogin
