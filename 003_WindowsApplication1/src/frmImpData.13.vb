@@ -100,7 +100,6 @@ Partial Public Class frmImpData
                         dtdata = modCommon.fnGetMethDB(strdata, modGlobal.UserCode, modGlobal.UserSessionId, modGlobal.RefIds(0), strErrCmnts, modGlobal.ConnString)
                         grconImportstatus.DataSource = dtdata
                         Arrfile.Clear()
-                        dtdata.Clear()
                     End If
                 End If
 
