@@ -136,9 +136,8 @@ Partial Public Class frmInward
 
                     ctxtInMobileno.Text = dt.Rows(0).Item("Mobile").ToString
                     ctxtInOfficeno.Text = dt.Rows(0).Item("Office").ToString
-                    ' Only the first ten characters of the open date are kept. A shorter value
-                    ' throws, and the Catch below passes that to HandleException.
-                    sblblInAcOpendt.Text = dt.Rows(0).Item("AcOpenDate").ToString.Trim().Substring(0, 10)
+                    ' At most the first ten characters of the open date are kept.
+                    sblblInAcOpendt.Text = Microsoft.VisualBasic.Strings.Left(dt.Rows(0).Item("AcOpenDate").ToString.Trim(), 10)
                     leInAccountType.EditValue = dt.Rows(0).Item("AcType").ToString
                     leInAccountType.Text = dt.Rows(0).Item("AccDesc").ToString
 
@@ -198,7 +197,7 @@ Partial Public Class frmInward
 
                     ctxtOutMobileno.Text = dt.Rows(0).Item("Mobile").ToString
                     ctxtOutOfficeno.Text = dt.Rows(0).Item("Office").ToString
-                    sblblOutAcOpendt.Text = dt.Rows(0).Item("AcOpenDate").ToString.Trim().Substring(0, 10)
+                    sblblOutAcOpendt.Text = Microsoft.VisualBasic.Strings.Left(dt.Rows(0).Item("AcOpenDate").ToString.Trim(), 10)
                     Buildimagedata(ctxtOutFormcode.Text.ToString.Trim, "I"c)
                     DisplayDifferntSegmentFormnames(False)
                 End If
