@@ -46,7 +46,7 @@ Partial Public Class frmJVFileExport
                 ' The payment code is both shown and stored as the value.
                 .Properties.ValueMember = "PAYMENTCODE"
                 .Properties.ShowPopupShadow = False
-                .SelectedText = 0
+                .ItemIndex = 0
             End With
         Else
             ' Any other type locks the picker and drops its text.
