@@ -184,6 +184,7 @@ Partial Public Class frmLDBranchmaster
         Dim lcSql As String
         Dim lcReturn As String
         Try
+            If Not lebranchcmsciti.Properties.DataSource Is Nothing Then Exit Sub
 
             lcSql = ""
             lcReturn = ""
@@ -228,6 +229,7 @@ Partial Public Class frmLDBranchmaster
         Dim lcSql As String
         Dim lcReturn As String
         Try
+            If Not lebranchcmshdfc.Properties.DataSource Is Nothing Then Exit Sub
 
             lcSql = ""
             lcReturn = ""
@@ -262,6 +264,7 @@ Partial Public Class frmLDBranchmaster
         Dim lcSql As String
         Dim lcReturn As String
         Try
+            If Not lebranchcmsicici.Properties.DataSource Is Nothing Then Exit Sub
 
             lcSql = ""
             lcReturn = ""
@@ -295,6 +298,7 @@ Partial Public Class frmLDBranchmaster
         Dim lcSql As String
         Dim lcReturn As String
         Try
+            If Not lebranchcmsidbi.Properties.DataSource Is Nothing Then Exit Sub
 
             lcSql = ""
             lcReturn = ""
@@ -329,6 +333,7 @@ Partial Public Class frmLDBranchmaster
         Dim lcSql As String
         Dim lcReturn As String
         Try
+            If Not lebranchcmsscb.Properties.DataSource Is Nothing Then Exit Sub
 
             lcSql = ""
             lcReturn = ""
@@ -360,6 +365,7 @@ Partial Public Class frmLDBranchmaster
         Dim lcSql As String
         Dim lcReturn As String
         Try
+            If Not lebranchcmsuti.Properties.DataSource Is Nothing Then Exit Sub
 
 
             lcSql = ""
