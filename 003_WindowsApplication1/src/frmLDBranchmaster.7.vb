@@ -98,12 +98,6 @@ Partial Public Class frmLDBranchmaster
                                 strmsg = _type
                             End If
 
-                            If _type = "INSERT" Then
-                                WaitForm.Instance.LD_LabelText("Branch details change", Me) = True
-                            Else
-                                WaitForm.Instance.LD_LabelText("Branch details Add", Me) = True
-                            End If
-
                             ' Builds one string of segment rows, each ending in "#" with fields
                             ' split by "!": segment!exchange!buid!first date!second date. For
                             ' example, a row with both dates blank gives "EQ!X!B1!NULL!NULL#".
@@ -196,10 +190,18 @@ Partial Public Class frmLDBranchmaster
                                 .Add("!LOCCODE=" & ctxtLocationCode.Text.ToString().Trim)
                                 .Add("!LOCNAME=" & ntxtLOCCode.Text)
                             End With
-                            WaitForm.Instance.LD_LabelText("Branch details", Nothing) = False
+                            If _type = "INSERT" Then
+                                WaitForm.Instance.LD_LabelText("Branch details change", Me) = True
+                            Else
+                                WaitForm.Instance.LD_LabelText("Branch details Add", Me) = True
+                            End If
                             ' The result starts with a two-character status code, and "20" means
                             ' success. The text after the code is what gets shown to the user.
-                            xmessage = CStr(LD_ExecuteProcedure("MSTO.UPDATE_MST_GALVETRO_BRANCH_PROC", gv, LD_Connection, LD_Provider, LD_Parameters(0), 1L))
+                            Try
+                                xmessage = CStr(LD_ExecuteProcedure("MSTO.UPDATE_MST_GALVETRO_BRANCH_PROC", gv, LD_Connection, LD_Provider, LD_Parameters(0), 1L))
+                            Finally
+                                WaitForm.Instance.LD_LabelText("Branch details", Nothing) = False
+                            End Try
                             ' A failure ends the save at once. Later default rows are skipped and
                             ' the form keeps its entries and edit state.
                             If xmessage.Substring(0, 2) <> "20" Then
