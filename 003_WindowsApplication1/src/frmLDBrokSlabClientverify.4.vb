@@ -7,7 +7,7 @@ Partial Public Class frmLDBrokSlabClientverify
 
     ''' <summary>
     ''' Colours both cells of a rate pair red when they differ. Either column of a pair triggers the
-    ''' check, so both cells get marked. Only this grid also scrolls.
+    ''' check, so both cells get marked.
     ''' </summary>
     Private Sub grVwJobbing_RowCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles grVwJobbing.RowCellStyle
         Dim View As GridView = grVwJobbing
@@ -27,11 +27,6 @@ Partial Public Class frmLDBrokSlabClientverify
                 ' count as a mismatch.
                 If cndspec <> cndTVspec Then
                     e.Appearance.ForeColor = Color.Red
-                    ' This event fires while cells are painted, so each painted row of this grid
-                    ' is scrolled to in turn, whether it matches or not.
-                    grVwJobbing.MakeRowVisible(irow, True)
-                Else
-                    grVwJobbing.MakeRowVisible(irow, False)
                 End If
             End If
         ElseIf e.Column.FieldName = "cndJspec" Or e.Column.FieldName = "cndTJspec" Then
