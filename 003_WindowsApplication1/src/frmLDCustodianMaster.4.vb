@@ -107,6 +107,7 @@ Partial Public Class frmLDCustodianMaster
                 ctxtterminalcode.Text = pcRetInfo(2).ToString
                 ctxtterminstitution.Text = pcRetInfo(0).ToString
             End If
+            FrmCD.Dispose()
         Catch ex As Exception
             HandleException(ex, Me)
         End Try
@@ -272,6 +273,7 @@ Partial Public Class frmLDCustodianMaster
     ''' </summary>
     Private Sub ctxtparticipantcode_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles ctxtparticipantcode.Validating
         Try
+            If cpFormType <> gCAdd Then Exit Try
             Dim mStrSQLQuery As String = "", mStrValue As String = ""
             Dim CValidate As New clsValidate
             mStrSQLQuery = ""
@@ -286,6 +288,7 @@ Partial Public Class frmLDCustodianMaster
             mStrValue = CValidate.GetRecord(mStrSQLQuery, 0)
             If mStrValue <> "" Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("This record already exists", Me.Text)
+                e.Cancel = True
                 Me.ctxtparticipantcode.Focus()
                 Exit Sub
             End If
