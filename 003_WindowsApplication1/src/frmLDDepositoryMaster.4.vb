@@ -44,28 +44,27 @@ Partial Public Class frmLDDepositoryMaster
                 LD_dt_GridDisplay = LD_ExecuteQueries(LD_Str_Query, LD_DATABASE_LOCATION, LD_TABLECONNECTION, LD_DATABASE_USERID(0), LD_ANY_STR, LD_V_Global_VariantDivCode)
                 If IsNothing(LD_dt_GridDisplay) = False Then
                     If LD_dt_GridDisplay.Rows.Count > 0 Then
-                        ' ToString turns a DBNull into an empty string. The late-bound Trim and
-                        ' CStr calls below throw on DBNull instead, which leaves the fields before
-                        ' it updated and the rest stale.
+                        ' ToString turns a DBNull into an empty string, so a null field is shown
+                        ' empty.
                         LD_Dt_Type = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_bankint).ToString().Trim()
-                        cCtxtDpName.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_DpName).Trim
+                        cCtxtDpName.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_DpName).ToString.Trim
                         cTxtDpCode.Text = ""
-                        cTxtDpCode.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Customer).Trim
-                        cCboDepository.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Depository).Trim
-                        cTxtContactPerson1.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Vat).Trim
-                        cTxtContactPerson2.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_CST).Trim
-                        cTxtAddress1.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Penalty).Trim
-                        cTxtAddress2.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Bank).Trim
-                        ctxtAddress3.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_TrFees).Trim
-                        LeCity.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Discount).Trim
+                        cTxtDpCode.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Customer).ToString.Trim
+                        cCboDepository.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Depository).ToString.Trim
+                        cTxtContactPerson1.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Vat).ToString.Trim
+                        cTxtContactPerson2.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_CST).ToString.Trim
+                        cTxtAddress1.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Penalty).ToString.Trim
+                        cTxtAddress2.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Bank).ToString.Trim
+                        ctxtAddress3.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_TrFees).ToString.Trim
+                        LeCity.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Discount).ToString.Trim
                         cTxtPinCode.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_AST)
-                        LeState.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Commission).Trim
-                        cTxtTelephoneNo1.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_PIN).Trim
-                        cTxtTelPhoneNo2.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Pan).Trim
-                        cTxtTelPhoneNo3.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_TeleNo1).Trim
-                        cTxtFAX.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_TeleNo2).Trim
-                        cTxtMobileNo.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Fax).Trim
-                        cTxtPagerNo.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_EmaiID).Trim
+                        LeState.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Commission).ToString.Trim
+                        cTxtTelephoneNo1.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_PIN).ToString.Trim
+                        cTxtTelPhoneNo2.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Pan).ToString.Trim
+                        cTxtTelPhoneNo3.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_TeleNo1).ToString.Trim
+                        cTxtFAX.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_TeleNo2).ToString.Trim
+                        cTxtMobileNo.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_Fax).ToString.Trim
+                        cTxtPagerNo.Text = LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_EmaiID).ToString.Trim
                         LD_Str_Dp_Code = CStr(LD_dt_GridDisplay.Rows(0)(LDGLOBALCOL.LD_CustomerType))
                     End If
                 End If
