@@ -165,7 +165,7 @@ Partial Public Class frmLDGlobalmodification
                 .FileName = lcFileSelected
                 .CheckFileExists = False
                 .CheckPathExists = True
-                .ShowDialog()
+                If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             End With
 
             If frmMenu.Cmdlg.FileName = "" Then
