@@ -124,6 +124,8 @@ Partial Public Class frmLdFamilysetting
             End If
         Catch ex As Exception
             exphandle(ex, Me)
+        Finally
+            frmSearchdetails.Dispose()
         End Try
     End Sub
 
@@ -155,6 +157,8 @@ Partial Public Class frmLdFamilysetting
             End If
         Catch ex As Exception
             exphandle(ex, Me)
+        Finally
+            frmSearchdetails.Dispose()
         End Try
     End Sub
     Private Sub GrVwLdFirmsetupManager_KeyDown(sender As Object, e As KeyEventArgs)
