@@ -84,6 +84,8 @@ Namespace Microsoft.Office.Interop.Outlook
                     End If
                     client.Send(message)
                 End Using
+                ' Mono's MailMessage.Dispose leaves the attachments' files open, so the next export to the same file fails.
+                message.Attachments.Dispose()
             End Using
         End Sub
 
