@@ -600,6 +600,13 @@ Public Class LdBrokerageTests
                 Assert.Equal(1, failed.RowCount)
                 Assert.Equal("Terminal Code Not Found", CStr(failed.GetRowCellValue(0, "Status")))
                 Assert.Equal("JOB00", Scalar("SELECT brokcode FROM ldbo.clientjob WHERE code = 'CL01'"))
+                ' Another file that is not a CSV: its message, and Transmit waits until a file is uploaded and imported again.
+                Dim txt = IO.Path.ChangeExtension(csv, ".txt")
+                IO.File.WriteAllText(txt, "x")
+                Assert.Equal({"Open", "Incorrect File Format, Please Select .CSV File"}, OtherMastersTests.Doing(Sub() Click(manager, "File"), file:=txt))
+                Assert.False(Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdTransmittold").Enabled)
+                OtherMastersTests.Doing(Sub() Click(manager, "File"), file:=csv)
+                Assert.Equal({"1 Records Valid, 1 Records Failed"}, AnsweringYes(Sub() Click(manager, "Import")))
 
                 ' Transmit sets the client's jobbing code valid up to that date.
                 Assert.Equal({"1 Records Updated, 1 Records Failed"}, AnsweringYes(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdTransmittold").PerformClick()))

@@ -550,6 +550,9 @@ Public Class LdGeneralMastersTests
             Assert.Equal({"ZENSATRO - Ld Bank Master:  Do You Want To Save ?   ", "ZENSATRO - Ld Bank Master: Saved Successfully."}, Click(screen, "Save", "Yes"))
             Assert.Equal("1|HDFC BANK|NEFT", CStr(Scalar("select firmnumber || '|' || fibsacct || '|' || cpaymentmode from ldbo.bank where oowncode = 'HDFC1'")))
             Assert.Equal("HDFC1", Field(screen, "ctxtBankCode").Text)
+            ' Browse and Find list the firm's banks.
+            Assert.Contains(Click(screen, "Browse", "HDFC1"), Function(m) m.EndsWith(": HDFC1"))
+            Assert.Contains(Click(screen, "Find", "LD-BankCode=HDFC1"), Function(m) m.EndsWith(": 1"))
             fill()
             Click(screen, "Save", "Yes")
             Assert.Contains("Bank code already exists.", shownTips)

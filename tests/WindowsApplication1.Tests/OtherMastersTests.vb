@@ -305,6 +305,7 @@ Public Class OtherMastersTests
     <InlineData("mnuidbisourcebank", "frmIdbibankmast", "ctxtBankCode", "ctxtBankName", "select cbankname from tblidbibank where cbankcode = 'MID'")>
     <InlineData("mnuEmployee", "frmEmployee", "ctxtEmployeecode", "ctxtEmployeename", "select cempname from tblempmaster where cempcode = 'MID'")>
     <InlineData("mnuCouriermast", "frmCourierMaster", "ctxtCourierCode", "ctxtCourierName", "select initcap(ccouriername) from tblcourier where ccouriercode = 'MID'")>
+    <InlineData("mIntroducer", "frmIntroducerInfo", "ctxtIntroducerCode", "ctxtIntroducerName", "select cintroducername from tblintroducer where cintroducercode = 'MID'")>
     Public Sub SaveAnsweredNoThenYesAddsTheRecord(item As String, screenName As String, codeBox As String, descBox As String, stored As String)
         Dim opened = Me.Opened(item, screenName)
         Try
