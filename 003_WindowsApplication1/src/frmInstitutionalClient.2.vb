@@ -214,12 +214,8 @@ Partial Public Class frmInstitutionalClient
         ldtSearchResults = ldGetDataTable(lcQuery, gcQueryType, gcUserID, gcServer(0), lcstringtowrite, gccdbfile)
         If Not ldtSearchResults Is Nothing Then
             ' With no rows or no table, the grid is cleared so no earlier client's rows remain.
-            If ldtSearchResults.Rows.Count > 0 Then
-                GrConInstitutional.DataSource = ldtSearchResults.DefaultView
-                GrvwInstitutional.BestFitColumns()
-            Else
-                GrConInstitutional.DataSource = ldtSearchResults.DefaultView
-            End If
+            GrConInstitutional.DataSource = ldtSearchResults.DefaultView
+            If ldtSearchResults.Rows.Count > 0 Then GrvwInstitutional.BestFitColumns()
         Else
             GrConInstitutional.DataSource = Nothing
         End If
