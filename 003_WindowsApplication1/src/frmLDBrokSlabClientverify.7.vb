@@ -136,8 +136,8 @@ Public Class frmLDBrokSlabClientverify
 
             ' Both dates start at the system date. Refresh stays disabled until the to-date is
             ' validated.
-            ddpfromdt.DateTime = DateTime.ParseExact(Format(gcSystemdate, "dd/MM/yyyy"), "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture)
-            ddptodt.DateTime = DateTime.ParseExact(Format(gcSystemdate, "dd/MM/yyyy"), "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture)
+            ddpfromdt.DateTime = gcSystemdate.Date
+            ddptodt.DateTime = gcSystemdate.Date
             cmdRefresh.Enabled = False
             cmdSave.Enabled = False
             cmdExcel.Enabled = False
