@@ -396,8 +396,7 @@ Partial Public Class frmLDClientImport
 #Region " Open Connection Instance - 3 "
 
     ''' <summary>
-    ''' Runs LD_Connect2 only when gConnectionOpen2 is Closed, so whether gConnectionOpen2 is opened
-    ''' here depends on the state of the third instance.
+    ''' Runs LD_Connect2 only when gConnectionOpen2 is Closed.
     ''' </summary>
     Private Function Open_Connection2()
 
