@@ -62,7 +62,7 @@ Partial Public Class frmLDGlobalmodification
         Try
             If leFieldList.Properties.DataSource Is Nothing Then
                 size = ""
-                size &= " SELECT distinct COLUMN_NAME, COLUMN_NAME from ALL_TAB_COLUMNS where out_owner  = '{DBUSER}'"
+                size &= " SELECT distinct COLUMN_NAME, COLUMN_NAME from ALL_TAB_COLUMNS where owner  = '{DBUSER}'"
                 size &= " AND table_name in("
                 If cboOption.Text.Trim() = "劳动合同" Then
                     size &= " <TABLE_LIST_01>"
