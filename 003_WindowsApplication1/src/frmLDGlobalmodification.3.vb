@@ -113,7 +113,7 @@ Partial Public Class frmLDGlobalmodification
                 ' to 111 further down also show the button but not the grid.
                 Case 36, 37, 38, 43, 48, 49, 51, 52, 53, 54, 5, 55, 56, 58, 59, 60, 61, 62, 63, 65, 5, 67, 68, 69, 70,
                         78, 79, 80, 81, 82, 83, 84, 85, 86, 87, 88, 89, 90, 91, 2, 92, 93, 94, 95, 96, 97, 98, 102, 103,
-                        104, 105, 106, 107, 108, 109, 110, 111
+                        104, 105, 106, 107
                     SetControlValueEdit(lblImportFile, btnImportFile)
                     grConImportData.Visible = True
                 Case 39
