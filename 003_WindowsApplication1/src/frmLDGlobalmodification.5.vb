@@ -84,7 +84,7 @@ Partial Public Class frmLDGlobalmodification
                         ' already be a valid comma-separated SQL value list. An employee is listed
                         ' if its supervise level falls in these lists or its department is in
                         ' gc_FP_Rgt_Department.
-                        Code += "   AND (A.SUPERVISE_LEVEL IN ((" & gc_FP_Supervise_Level & "),A.EMPLOYEE_CODE"
+                        Code += "   AND (A.SUPERVISE_LEVEL IN ((" & gc_FP_Supervise_Level & ")"
                         Code += "                             ,(" & gc_FP_Supervise_Level_7 & ")"
                         Code += "                             ,(" & gc_FP_Supervise_Level_6 & ")"
                         Code += "                             ,(" & gc_FP_Supervise_Level_5 & ")"
