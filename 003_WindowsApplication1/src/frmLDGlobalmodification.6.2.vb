@@ -72,7 +72,7 @@ Partial Public Class frmLDGlobalmodification
                     Case Else
                         Exit Sub
                 End Select
-                Dim lcFormHelpForm As New frmCommonSearch
+                Using lcFormHelpForm As New frmCommonSearch
                 With lcFormHelpForm
                     pHelpon = ""
 
@@ -94,6 +94,7 @@ Partial Public Class frmLDGlobalmodification
                     sender.Text = lcResultArray(0)
 
                 End With
+                End Using
             End If
         Catch ex As System.Exception
             CatchOperations(ex)
@@ -110,16 +111,19 @@ Partial Public Class frmLDGlobalmodification
                     ' as AR. The accepted values are AF, AR, AH and CH.
                     If sender.text.trim <> "AF" And sender.text.trim <> "AR" And sender.text.trim <> "AH" And sender.text.trim <> "CH" Then
                         XtraMessageBox.Show("Invalid Demat Payout Status Please Select AR or AH", "ZENSATRO - Error")
+                        e.Cancel = True
                         sender.focus()
                         Exit Sub
                     End If
                 Case 3
                     If ValidateEntry("Family", ctrlTextEdit1.Text.Trim) = False Then
+                        e.Cancel = True
                         sender.focus()
                         Exit Sub
                     End If
                 Case 4
                     If ValidateEntry("LD SubGroup", ctrlTextEdit1.Text.Trim) = False Then
+                        e.Cancel = True
                         sender.focus()
                         Exit Sub
                     End If
@@ -128,6 +132,7 @@ Partial Public Class frmLDGlobalmodification
                     ' accepted.
                     If sender.text.trim <> "Y" And sender.text.trim <> "N" Then
                         XtraMessageBox.Show("Invalid Value , Please Select Y or N", "ZENSATRO - Error")
+                        e.Cancel = True
                         sender.focus()
                         Exit Sub
                     End If
