@@ -75,12 +75,14 @@ Partial Public Class frmLDGlobalmodification
                         If cboOption.Text.Trim() = LanguageManager.GetString(SharedLanguages.emtextdesc) Then
                             WhereCondition = ""
                             WhereCondition += " select a.pa_code, a.pa_name_vn "
+                            WhereCondition += " from hrprofession a "
                             Caption = cboOption.Text
                             SearchFieldlist = LanguageManager.GetString(SharedLanguages.pprocode) & "," & LanguageManager.GetString(SharedLanguages.pproname)
                         End If
                         If cboOption.Text.Trim() = LanguageManager.GetString(SharedLanguages.emtextfunc) Then
                             WhereCondition = ""
                             WhereCondition += " select a.de_code, a.de_name_vn "
+                            WhereCondition += " from hrdepartment a "
                             Caption = cboOption.Text
                             SearchFieldlist = LanguageManager.GetString(SharedLanguages.pdepcode) & "," & LanguageManager.GetString(SharedLanguages.pdepname)
                         End If
@@ -88,7 +90,7 @@ Partial Public Class frmLDGlobalmodification
                         Exit Sub
                 End Select
 
-                Dim frm As New frmCommonSearch
+                Using frm As New frmCommonSearch
                 With frm
                     DevClass.SearchRetString = ""
                     .pcSearchFormCap = leFieldList.Text
@@ -106,6 +108,7 @@ Partial Public Class frmLDGlobalmodification
                     ' Option Strict being off.
                     sender.text = fgetresult(0) 'search ok
                 End With
+                End Using
 
             End If
         Catch ex As Exception
