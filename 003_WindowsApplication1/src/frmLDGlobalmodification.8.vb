@@ -28,8 +28,8 @@ Partial Public Class frmLDGlobalmodification
 
             Dim strFileName As String = "ALL1\MyC"
 
-            lsPath = strFileName & Now.ToString("ddMMyyyyhhmmss") & ".txt"
-            Dim sw As New StreamWriter(goSetup.gsFullPath & "\" & lsPath, False, System.Text.Encoding.Default)
+            lsPath = strFileName & Now.ToString("ddMMyyyyHHmmss") & ".txt"
+            Using sw As New StreamWriter(goSetup.gsFullPath & "\" & lsPath, False, System.Text.Encoding.Default)
 
             For i As Integer = 0 To grvwselect.RowCount - 1
                 If grvwselect.GetRowCellValue(i, "fld_cbncheck") = 1 Then
@@ -40,6 +40,7 @@ Partial Public Class frmLDGlobalmodification
 
             sw.WriteLine("<S>")
             sw.Close()
+            End Using
 
             Select Case leFieldList.EditValue
                 Case 2, 7, 13, 17, 18, 36, 37, 38, 43, 48, 49, 51, 52, 53, 54, 5, 55, 56, 59, 60, 61, 62, 63, 65, 58, 67, 68, 69, 70, 71, 72, 73, 74, 75, 76, 77, 78, 79, 80, 81, 82, 83, 84, 85, 86, 87, 88, 89, 90, 91, 92, 93, 94, 95, 96, 97, 98, 99, 102, 103, 104, 105, 106, 107, 108, 109, 110, 111
@@ -529,7 +530,7 @@ Partial Public Class frmLDGlobalmodification
                                 If goSetup.User_Profile = goSetup.cuserprofiles.sprofilename Then
                                     If goSetup.SQLServerName = "oraMage" Then
                                         goSetup.gsDvalue = Rnd()
-                                        listPre(0) &= ("<Msg20>" & goSetup.gsDvalue)
+                                        listPre(0) = lsexist & "<Msg20>" & goSetup.gsDvalue
                                         Logger.WriteLog(LogCategory.NORMAL, ("Writing msg123 And  Key Param:" & listPre(0)))
                                         listPre(0) = CommonCryptoEngine.EncryptSql(listPre(0), "<SQL_ENCRYPTION_KEY>")
                                         Logger.WriteLog(LogCategory.NORMAL, ("Writing Msg120 and Key Param:" & listPre(0)))
@@ -542,7 +543,7 @@ Partial Public Class frmLDGlobalmodification
                                     Exit Sub
                                 End If
                                 If dtcolres IsNot Nothing Then
-                                    If dtcolres.Columns.Count > 0 Then
+                                    If dtcolres.Columns.Count > 0 AndAlso ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
                                         DT1 = ds.Tables(0)
                                         dtcolres.Merge(DT1)
                                     End If
@@ -554,7 +555,7 @@ Partial Public Class frmLDGlobalmodification
                                 If goSetup.User_Profile = goSetup.cuserprofiles.sprofilename Then
                                     If goSetup.SQLServerName = "oraMage" Then
                                         goSetup.gsDvalue = Rnd()
-                                        listPre(0) &= ("<Msg20>" & goSetup.gsDvalue)
+                                        listPre(0) = lsexist & "<Msg20>" & goSetup.gsDvalue
                                         Logger.WriteLog(LogCategory.NORMAL, ("Writing msg123 And  Key Param:" & listPre(0)))
                                         listPre(0) = CommonCryptoEngine.EncryptSql(listPre(0), "<SQL_ENCRYPTION_KEY>")
                                         Logger.WriteLog(LogCategory.NORMAL, ("Writing Msg120 and Key Param:" & listPre(0)))
@@ -581,7 +582,7 @@ Partial Public Class frmLDGlobalmodification
                                     Exit Sub
                                 End If
                                 If dtcolres IsNot Nothing Then
-                                    If dtcolres.Columns.Count > 0 Then
+                                    If dtcolres.Columns.Count > 0 AndAlso ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
                                         DT2 = ds.Tables(0)
                                         dtcolres.Merge(DT2)
                                     End If
@@ -654,6 +655,8 @@ Partial Public Class frmLDGlobalmodification
 
         Catch ex As Exception
             WriteSupportLog(ex, Nothing)
+            WaitForm.Instance("fmain", Nothing) = False
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK)
         End Try
     End Sub
 
