@@ -177,14 +177,14 @@ Partial Public Class frmLDGlobalmodification
                 strfileToOpen = frmMain.Cmdlg.FileName
 
                 If strfileToOpen.Contains(".") Then
-                    ' Replace acts on every dot in the full path, directories included, and Rename
+                    ' Replace acts on every dot in the file name only, and Rename
                     ' then moves the picked file itself, so its old name no longer exists. For
                     ' example, "list.txt" becomes "list_dd-MM-yyyy.txt" with today's date.
-                    strDestFile = strfileToOpen.Replace(".", "_" + Date.Now.ToString("dd-MM-yyyy") + ".")
+                    strDestFile = Path.Combine(Path.GetDirectoryName(strfileToOpen), Path.GetFileName(strfileToOpen).Replace(".", "_" + Date.Now.ToString("dd-MM-yyyy") + "."))
                 Else
                     ' With no dot, the date goes before each hyphen. With neither a dot nor a
                     ' hyphen, the name stays the same.
-                    strDestFile = strfileToOpen.Replace("-", "_" + Date.Now.ToString("dd-MM-yyyy") + "-")
+                    strDestFile = Path.Combine(Path.GetDirectoryName(strfileToOpen), Path.GetFileName(strfileToOpen).Replace("-", "_" + Date.Now.ToString("dd-MM-yyyy") + "-"))
                 End If
                 Rename(strfileToOpen, strDestFile)
                 Dim strSourceDir As String
@@ -216,6 +216,7 @@ Partial Public Class frmLDGlobalmodification
                 ads = CopyFile(strpath & strDestFile, strDestFile, Nothing)
                 Dim bln As Boolean
                 bln = CreateDirectory(strSourceDir, strDestFile)
+                Me.cmdsave.Enabled = True
                 Exit Sub
             End If
         Catch ex As Exception
@@ -225,7 +226,6 @@ Partial Public Class frmLDGlobalmodification
 
     Private Sub btnImportFile_Click(sender As Object, e As EventArgs) Handles btnImportFile.Click
         cmdselect_old()
-        Me.cmdsave.Enabled = True
     End Sub
 
     Private Sub ctxtClientCode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtClientCode.KeyDown
