@@ -207,6 +207,7 @@ Partial Public Class frmLDGlobalmodification
             Dim x As DialogResult = XtraMessageBox.Show("No Data Found Select Another One...")
             DisplayError(ex, Nothing)
             Me.Dispose()
+            Exit Sub
         End Try
 
         grconselect.DataSource = dtb
