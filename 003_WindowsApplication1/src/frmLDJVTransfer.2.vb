@@ -28,15 +28,15 @@ Public Class frmLDJVTransfer
         Try
             Dim lnVri As Integer
             lnVri = 0
-            If grVwTransmit.RowCount = 0 Then
+            If grVwTransmit.RowCount = 0 AndAlso nchkTransmitAll.Checked Then
                 XtraMessageBox.Show("No Details Found", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                 ' Unticking raises CheckedChanged again.
                 nchkTransmitAll.Checked = False
             ElseIf nchkTransmitAll.CheckState = CheckState.Unchecked Then
                 For lnVri = 0 To grVwTransmit.RowCount - 1
-                    ' Treats the grid row index as the DataTable row index, so this relies on the
-                    ' grid showing rows in table order.
-                    moClientTransmit.Rows(lnVri)("CCHK1") = 0
+                    ' Maps each grid row to its own DataTable row, so sorting and filtering in the
+                    ' grid are followed.
+                    grVwTransmit.GetDataRow(lnVri)("CCHK1") = 0
                     grVwTransmit.SetRowCellValue(lnVri, "STATUS", " ")
                     grVwTransmit.SetRowCellValue(lnVri, "TDATE", " ")
                     moClientTransmit.AcceptChanges()
@@ -44,7 +44,7 @@ Public Class frmLDJVTransfer
                 Next
             Else
                 For lnVri = 0 To grVwTransmit.RowCount - 1
-                    moClientTransmit.Rows(lnVri)("CCHK1") = 1
+                    grVwTransmit.GetDataRow(lnVri)("CCHK1") = 1
                     ' Status and date only mark the row on screen. The voucher file takes its date
                     ' from the database in cmdSave_Click.
                     grVwTransmit.SetRowCellValue(lnVri, "STATUS", "T")
@@ -175,15 +175,15 @@ Public Class frmLDJVTransfer
         Try
             If grVwTransmit.FocusedRowHandle >= 0 Then
                 If DirectCast(sender, CheckEdit).CheckState = CheckState.Unchecked Then
-                    ' FocusedRowHandle is used as the DataTable row index, and negative handles
+                    ' FocusedRowHandle is mapped to its DataTable row, and negative handles
                     ' are skipped.
-                    moClientTransmit.Rows(grVwTransmit.FocusedRowHandle)("CCHK1") = 0
+                    grVwTransmit.GetDataRow(grVwTransmit.FocusedRowHandle)("CCHK1") = 0
                     grVwTransmit.SetRowCellValue(grVwTransmit.FocusedRowHandle, "STATUS", " ")
                     grVwTransmit.SetRowCellValue(grVwTransmit.FocusedRowHandle, "TDATE", " ")
                     moClientTransmit.AcceptChanges()
                     grVwTransmit.RefreshData()
                 Else
-                    moClientTransmit.Rows(grVwTransmit.FocusedRowHandle)("CCHK1") = 1
+                    grVwTransmit.GetDataRow(grVwTransmit.FocusedRowHandle)("CCHK1") = 1
                     grVwTransmit.SetRowCellValue(grVwTransmit.FocusedRowHandle, "STATUS", "T")
                     grVwTransmit.SetRowCellValue(grVwTransmit.FocusedRowHandle, "TDATE", Format(Now, "dd/MM/yyyy"))
                     moClientTransmit.AcceptChanges()
@@ -306,8 +306,7 @@ Public Class frmLDJVTransfer
                                 lcQuery = ""
                                 ' The next voucher number is LASTSERIESNO + 1, e.g. 41 gives
                                 ' "0000042". With no matching series row it is 1. If the query
-                                ' returns Nothing, lcjvnumber keeps the value from the previous
-                                ' firm or client.
+                                ' returns Nothing, its error is shown and the save stops.
                                 lcQuery = lcQuery & "SELECT LPAD(SERIESTAG.LASTSERIESNO+1,7,0) AS JVNUMBER FROM LDBO.SERIESTAG@CMLDLINK "
                                 lcQuery = lcQuery & "WHERE SERIESTAG.SERIESCODE='" & lcJvSeriesCode.Replace("'", "''") & "' AND SERIESTAG.SERIESTAG='JV' "
                                 lcQuery = lcQuery & "AND  SERIESTAG.FIRMNUMBER='" & lcFirmNumber.Replace("'", "''") & "'"
@@ -319,11 +318,14 @@ Public Class frmLDJVTransfer
                                     Else
                                         lcjvnumber = 1
                                     End If
+                                Else
+                                    XtraMessageBox.Show(lcErrmsg, "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
+                                    Exit Sub
                                 End If
                                 ltLastSeriesNo = Nothing
                                 ' False overwrites any existing file. Encoding.Default writes in
                                 ' the system ANSI code page.
-                                Dim strwriter As New StreamWriter(gcLocalOutPutFolder + "\" + lcCCMToLDjvtransfile, False, System.Text.Encoding.Default)
+                                Using strwriter As New StreamWriter(gcLocalOutPutFolder + "\" + lcCCMToLDjvtransfile, False, System.Text.Encoding.Default)
                                 Dim strCrdr As String = ""
                                 ' Line layout is "JV", the series code padded to 5, then the
                                 ' number padded to 7, e.g. series "AB" and 42 give "JVAB
@@ -382,6 +384,7 @@ Public Class frmLDJVTransfer
 
                                 strwriter.WriteLine(strCrdr)
                                 strwriter.Close()
+                                End Using
 
                                 lcFilePath = lcOpenfile
                                 ' Removes an earlier copy at the download target before the file
