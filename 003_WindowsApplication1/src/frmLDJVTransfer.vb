@@ -22,8 +22,8 @@ Public Class frmLDJVTransfer
     ''' </summary>
     Dim flgAllowClose As Boolean
     ''' <summary>
-    ''' dtGrid backs the grid. The tick handlers use a view row index directly as a dtGrid.Rows
-    ''' index, which only matches while the view is neither sorted nor filtered.
+    ''' dtGrid backs the grid. The tick handlers reach its rows through the view's row handles,
+    ''' so they stay correct while the view is sorted or filtered.
     ''' </summary>
     Dim dtGrid, datlist, dtList As New DataTable
     Dim headerDts As String
@@ -47,7 +47,7 @@ Public Class frmLDJVTransfer
             If Not (grVwTransmit.RowCount = 0) Then
                 If nchkTransmitAll.CheckState = CheckState.Unchecked Then
                     For iCnt = 0 To grVwTransmit.RowCount - 1
-                        dtGrid.Rows(iCnt)("CCHK1") = 0
+                        grVwTransmit.GetDataRow(iCnt)("CCHK1") = 0
                         grVwTransmit.SetRowCellValue(iCnt, "chk2", "False")
                         grVwTransmit.SetRowCellValue(iCnt, "chk2datetime", "False")
                         ' AcceptChanges runs after each row, so the table never holds pending
@@ -58,7 +58,7 @@ Public Class frmLDJVTransfer
 
                 Else
                     For iCnt = 0 To grVwTransmit.RowCount - 1
-                        dtGrid.Rows(iCnt)("CCHK1") = 1
+                        grVwTransmit.GetDataRow(iCnt)("CCHK1") = 1
                         grVwTransmit.SetRowCellValue(iCnt, "chk2", "True")
                         ' Uses the same dd-MMM-yyyy pattern as the to_char in the refresh query,
                         ' so a loaded date and a freshly ticked date look alike.
@@ -217,13 +217,13 @@ Public Class frmLDJVTransfer
             If grVwTransmit.FocusedRowHandle >= 0 Then
 
                 If Not CType(sender, CheckEdit).Checked Then
-                    dtGrid.Rows(grVwTransmit.FocusedRowHandle)("CCHK1") = 0
+                    grVwTransmit.GetDataRow(grVwTransmit.FocusedRowHandle)("CCHK1") = 0
                     grVwTransmit.SetRowCellValue(grVwTransmit.FocusedRowHandle, "chk2", "False")
                     grVwTransmit.SetRowCellValue(grVwTransmit.FocusedRowHandle, "chk2datetime", "False")
                     dtGrid.AcceptChanges()
                     grVwTransmit.RefreshData()
                 Else
-                    dtGrid.Rows(grVwTransmit.FocusedRowHandle)("CCHK1") = 1
+                    grVwTransmit.GetDataRow(grVwTransmit.FocusedRowHandle)("CCHK1") = 1
                     grVwTransmit.SetRowCellValue(grVwTransmit.FocusedRowHandle, "chk2", "True")
                     grVwTransmit.SetRowCellValue(grVwTransmit.FocusedRowHandle, "chk2datetime", Format(Now, "dd-MMM-yyyy"))
                     dtGrid.AcceptChanges()
@@ -398,6 +398,7 @@ Public Class frmLDJVTransfer
                                 ' Existing content is overwritten. The text is written in the
                                 ' system ANSI code page.
                                 dat1 = New StreamWriter(filers & "" & filess, False, System.Text.Encoding.Default)
+                                Try
 
                                 RSTEXP = ""
                                 ' Fixed layout: the first field is padded with spaces to 5
@@ -436,9 +437,11 @@ Public Class frmLDJVTransfer
                                 RSTEXP &= ""
 
                                 dat1.WriteLine(RSTEXP)
+                                Finally
                                 ' The writer must be closed, which flushes it, before FileCopy
                                 ' reads the file.
                                 dat1.Close()
+                                End Try
 
                                 filename = fileycdiy
                                 filename1 = expPath & "" & (grVwTransmit.GetRowCellValue(i, "CCLIENTCODE")).ToString.Trim() & interval & ".dat"
