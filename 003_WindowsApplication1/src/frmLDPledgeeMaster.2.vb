@@ -115,6 +115,8 @@ Partial Public Class frmLDPledgeeMaster
             End With
         Catch ex As Exception
             exceptionRoutine(ex, Me)
+        Finally
+            lForm.Dispose()
         End Try
     End Sub
 
