@@ -72,8 +72,11 @@ Partial Public Class frmLDPledgeeMaster
             Next
             WaitForm.Instance.Visible = False
             clsGeneralFunctions.getInstance.SetDtAsGridSource(dt, Me, True, "LdMastView", Nothing, False, True, False)
+        Catch lException As System.Exception
+            MessageHandler(lException, Me)
         Finally
-            dt.Dispose()
+            WaitForm.Instance.Visible = False
+            If dt IsNot Nothing Then dt.Dispose()
         End Try
     End Sub
 
@@ -126,7 +129,7 @@ Partial Public Class frmLDPledgeeMaster
                     XtraMessageBox.Show("Plegee ID Cannot be null", "CCM Regional Office - " & Text, MessageBoxButtons.OK)
                     ctxtPledgeeID.Focus()
                     Exit Sub
-                ElseIf ctxtPledgeeID.Text.Trim.Length <> 8 Then
+                ElseIf mFormMode = "ADD" AndAlso ctxtPledgeeID.Text.Trim.Length <> 8 Then
                     If mFormMode = "ADD" Then
                         XtraMessageBox.Show("Plegdee ID length must be 8 characters ", Me.Text)
                         ctxtPledgeeID.Focus()
@@ -216,6 +219,8 @@ Partial Public Class frmLDPledgeeMaster
 
         Catch lException As Exception
             MessageHandler(lException, Me)
+        Finally
+            lFRM.Dispose()
         End Try
     End Sub
 
@@ -277,10 +282,9 @@ Partial Public Class frmLDPledgeeMaster
 
             mLDToolBar.LD_ToolBar(Me, brMainMenu, Me.BarMainMenu, lstrarr)
             DisplayGrid()
-            ' The row at the navigator's current position is read before any count check, so an
-            ' empty table throws here and the Catch skips the rest of the setup, including the
-            ' firm list and the toolbar state.
-            holdId = mHRDTDT.Rows(dnFillDisplay.Position).Item(0).ToString.Trim
+            ' The row at the navigator's current position is read only when the table has rows,
+            ' so an empty table still gets the firm list and the toolbar state.
+            If mHRDTDT.Rows.Count > 0 Then holdId = mHRDTDT.Rows(dnFillDisplay.Position).Item(0).ToString.Trim
             ' The handler is called directly so the fields show the starting row without waiting
             ' for a position change.
             dnFillDisplay_PositionChanged(sender, e)
