@@ -91,10 +91,10 @@ Partial Public Class frmLDPledgeeMaster
             End If
 
             Dim pnFocusedRow As Integer = grvwPledgeeDetails.FocusedRowHandle
-            If pnFocusedRow = 0 Then Exit Sub
+            If pnFocusedRow < 0 Then Exit Sub
             If grvwPledgeeDetails.GetRowCellValue(pnFocusedRow, cgPledgeeCode).ToString.Trim = "" Then Exit Sub
 
-            cVaultFind(grvwPledgeeDetails.GetRowCellValue(pnFocusedRow, cgPlFirmNumber), grvwPledgeeDetails.GetRowCellValue(pnFocusedRow, cgPledgeeCode), grvwPledgeeDetails.GetRowCellValue(pnFocusedRow, cgPlPledgeeId))
+            cVaultFind(grvwPledgeeDetails.GetRowCellValue(pnFocusedRow, cgPlFirmNumber), grvwPledgeeDetails.GetRowCellValue(pnFocusedRow, cgPlPledgeeId), grvwPledgeeDetails.GetRowCellValue(pnFocusedRow, cgPledgeeCode))
             dnFillDisplay.Position = pnFocusedRow
         Catch ex As Exception
             MessageHandler(ex, Me)
@@ -117,6 +117,7 @@ Partial Public Class frmLDPledgeeMaster
             End If
             If result <> "" Then
                 Dim res As DialogResult = XtraMessageBox.Show("Entered Data Is Not Available In Database, Select Alternate Option.", Me.Text)
+                e.Cancel = True
                 Dim setfocus = ctxtPledgeeCode.Focus()
                 Exit Sub
             End If
@@ -204,6 +205,8 @@ Partial Public Class frmLDPledgeeMaster
 
         Catch ex As Exception
             MessageHandler(ex, Me)
+        Finally
+            frmCmnSrch.Dispose()
         End Try
     End Sub
     Private Sub lecccmcode_HandleCreated(sender As Object, e As EventArgs) Handles lecccmcode.HandleCreated
