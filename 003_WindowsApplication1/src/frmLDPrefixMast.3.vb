@@ -65,7 +65,7 @@ Partial Public Class frmLDPrefixMast
             Dim strError As String = ""
 
             sSQL = ""
-            sSQL = sSQL & "SELECT mfirm.firmcode,mexchange.exchangecode,mbook.settlementtypecode,mbook.bookname,mmodulereprtmap.reportid,mmodulereprtmap.reportlocation,mmodulereprtmap.activityid,mmodulereprtmap.frequencycode "
+            sSQL = sSQL & "SELECT mfirm.firmcode,mexchange.exchangecode,mexchange.exchangename,mbook.settlementtypecode,mbook.bookname,mmodulereprtmap.reportid,mmodulereprtmap.reportlocation,mmodulereprtmap.activityid,mmodulereprtmap.frequencycode "
             sSQL = sSQL & "FROM mfirm,mexchange,mbook,mmodulereprtmap "
             ' Single quotes are doubled to stay inside the SQL literal, so O'Neil becomes
             ' 'O''Neil'.
@@ -94,8 +94,8 @@ Partial Public Class frmLDPrefixMast
                     ' they already held.
                     ccboFirmnumber.Text = dTFirmDetails.Rows(0)("firmcode").ToString.Trim
 
-                    leexchange.EditValue = dTFirmDetails.Rows(0)("exchangecode").ToString
-                    leexchange.Text = dTFirmDetails.Rows(0)("exchangecode").ToString
+                    leexchange.EditValue = "(" & dTFirmDetails.Rows(0)("exchangecode").ToString & ") " & dTFirmDetails.Rows(0)("exchangename").ToString
+                    leexchange.Text = "(" & dTFirmDetails.Rows(0)("exchangecode").ToString & ") " & dTFirmDetails.Rows(0)("exchangename").ToString
 
                     ' EditValue takes the settlement type code (the lookup's ValueMember) and Text
                     ' takes the book name (its DisplayMember).
@@ -263,7 +263,7 @@ Partial Public Class frmLDPrefixMast
                 If .Properties.DataSource Is Nothing Then
 
                     sSQL = ""
-                    sSQL = sSQL & "SELECT Settlementtypecode,booktype,booksettypecode,bookname FROM msettlementtypemap where "
+                    sSQL = sSQL & "SELECT Settlementtypecode,booktype,booksettypecode,bookname FROM msettlementtypemap "
 
                     If clsCommon.i_ApplicationDBMode = clsCommon.ApplicationDBMode Then
                         clsCommon.CTranID = Rnd()
