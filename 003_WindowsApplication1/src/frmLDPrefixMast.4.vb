@@ -55,7 +55,6 @@ Partial Public Class frmLDPrefixMast
 
         Try
 
-            If msUpdatemode = "EDIT" Then
                 If ccboFirmnumber.Text = String.Empty Then
                     Dim rs As DialogResult = XtraMessageBox.Show("Firm Number is a Mandatory Field", gsProjectName + " - " + Me.Text, MessageBoxButtons.OK) : Me.ccboFirmnumber.Focus() : Exit Sub
                 ElseIf leexchange.Text.ToString.Trim = "" Then
@@ -68,7 +67,6 @@ Partial Public Class frmLDPrefixMast
                     Dim rs As DialogResult = XtraMessageBox.Show("Settlement is a Mandatory Field", gsProjectName + " - " + Me.Text, MessageBoxButtons.OK)
                     Me.ctxtSettlement.Focus() : Exit Sub
                 End If
-            End If
             Dim intmsgwarningflagvalue As String
             intmsgwarningflagvalue = XtraMessageBox.Show("Do you want to Update ...", gsProjectName + " - " + Me.Text, MessageBoxButtons.YesNoCancel)
             If intmsgwarningflagvalue = vbYes Then
@@ -96,16 +94,16 @@ Partial Public Class frmLDPrefixMast
 
             With oArrayList
                 .Add("")
-                .Add(" inpre_firmnumber = '" + Me.ccboFirmnumber.Text.ToString.Trim)
+                .Add(" inpre_firmnumber = '" + Me.ccboFirmnumber.Text.ToString.Trim.Replace("'", "''"))
                 .Add(" inpre_finyear = " + pcFinYear.Substring(0, 4))
                 .Add(" inpre_booktype = '" + msUpdatemode)
-                .Add(" inpre_boe     = '" + Me.leexchange.Text.ToString.Trim)
-                .Add("" + Me.leBookType.Text.ToString.Trim)
-                .Add(" inpre_bookto = '" & Me.leBookType.EditValue)
-                .Add(" inpre_stldelimiter = '" + Me.ctxtSettlement.Text.ToString.Trim)
-                .Add(" inpre_billprefix = '" + Me.ctxtBillPrefix.Text.ToString.Trim)
-                .Add(" inpre_delnoteprefix = '" + Me.ctxtDeliveryNote.Text.ToString.Trim)
-                .Add(" inpre_contractprefix = '" + Me.ctxtContractPrefix.Text.ToString.Trim)
+                .Add(" inpre_boe     = '" + Me.leexchange.Text.ToString.Trim.Replace("'", "''"))
+                .Add("" + Me.leBookType.Text.ToString.Trim.Replace("'", "''"))
+                .Add(" inpre_bookto = '" & Convert.ToString(Me.leBookType.EditValue).Replace("'", "''"))
+                .Add(" inpre_stldelimiter = '" + Me.ctxtSettlement.Text.ToString.Trim.Replace("'", "''"))
+                .Add(" inpre_billprefix = '" + Me.ctxtBillPrefix.Text.ToString.Trim.Replace("'", "''"))
+                .Add(" inpre_delnoteprefix = '" + Me.ctxtDeliveryNote.Text.ToString.Trim.Replace("'", "''"))
+                .Add(" inpre_contractprefix = '" + Me.ctxtContractPrefix.Text.ToString.Trim.Replace("'", "''"))
             End With
 
             WaitForm.Instance("", Nothing) = False
@@ -269,6 +267,8 @@ Partial Public Class frmLDPrefixMast
 
         Catch Exp As Exception
             ShowErrorMessage(Exp, Me)
+        Finally
+            coBrowseHelp.Dispose()
         End Try
     End Sub
 End Class
