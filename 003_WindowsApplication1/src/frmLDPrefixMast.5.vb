@@ -159,12 +159,13 @@ Partial Public Class frmLDPrefixMast
 
 #Region "Search option for settlement"
     Private Sub ctxtSettlement_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtSettlement.KeyDown
-        Dim llCommonSearch As New frmCommonSearch
+        Dim llCommonSearch As frmCommonSearch = Nothing
         Dim lcCommonSearch As String = ""
         Try
             ' With no mode set, F2 does not open the settlement search.
             If pcOperationMode = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
+                llCommonSearch = New frmCommonSearch
                 goclsCommonFunctionality.pcRetString = ""
                 lcCommonSearch = ""
 
@@ -188,6 +189,8 @@ Partial Public Class frmLDPrefixMast
             End If
         Catch ex As Exception
             goclsCommonFunctionality.ShowException(ex, Me)
+        Finally
+            If llCommonSearch IsNot Nothing Then llCommonSearch.Dispose()
         End Try
     End Sub
 #End Region
