@@ -554,6 +554,7 @@ Public Class frmLDPrefixMast
             mcexchange = ""  '' start post save
             If mcUact <> "D" Then
                mcexchange = leexchange.Text.ToString.Trim
+               mcfirmno = ccboFirmnumber.Text.ToString.Split(","c)(0).Trim
                ' Kept as the group code, because that is the column DisplayRecords filters on.
                mcgroupcode = leBookType.EditValue
                mcvallan = ctxtSettlement.Text.ToString.Trim
@@ -590,9 +591,8 @@ Public Class frmLDPrefixMast
          If mcexchange = "" Or mcgroupcode = "" Or mcvallan = "" Then '' start post save
             If moDatatable.Rows.Count > 0 Then DisplayRecords(moDatatable.Rows(dnFillDisplay.Position)(0).ToString, moDatatable.Rows(dnFillDisplay.Position)(1).ToString, moDatatable.Rows(dnFillDisplay.Position)(2).ToString, moDatatable.Rows(dnFillDisplay.Position)(3).ToString)
          Else
-            ' mcfirmno is never assigned in this class, so it stays empty here. DisplayRecords
-            ' then drops the firm filter and shows the first firm stored under the saved exchange,
-            ' group code and settlement.
+            ' mcfirmno holds the firm of the record just saved, so DisplayRecords shows that firm
+            ' under the saved exchange, group code and settlement.
             DisplayRecords(mcfirmno, mcexchange, mcgroupcode, mcvallan)  '' End post save
          End If  '' End post save
          ccboFirmnumber.Visible = False
@@ -611,7 +611,7 @@ Public Class frmLDPrefixMast
       End Try
    End Sub
 
-   Private Sub grvwPrefixNumber_KeyDown(sender As Object, e As KeyEventArgs) Handles grvwPrefixNumber.KeyDown
+   Private Sub grvwPrefixNumber_KeyDown(sender As Object, e As KeyEventArgs) Handles grvwPrefixNumber.KeyUp
       Dim lnRowHandle As Integer
       Try
          ' Row selection drives the display only outside add and edit, so a click cannot overwrite
@@ -747,7 +747,7 @@ Public Class frmLDPrefixMast
    Private Sub frmLDPrefixMast_frmExcel() Handles Me.frmExcel
       ' The timestamp in the name, down to the second, keeps repeated exports from overwriting
       ' each other.
-      Dim lcfile As String = "ProfileNumber_" & Now.ToString("ddMMyyHHmmss") & ".xls"
+      Dim lcfile As String = "ProfileNumber_" & Now.ToString("ddMMyyHHmmss") & ".xlsx"
       Try
          grvwPrefixNumber.ExportToXlsx(gcLocalOutPutFolder & "\" & lcfile)
          Format_GridExcelfile(gcLocalOutPutFolder & "\" & lcfile, "Bill Prefix Details", "A1:H8", grvwPrefixNumber.Columns.Count, grvwPrefixNumber.RowCount, "")

@@ -329,7 +329,7 @@ Public Class LdOtherMastersTests
             Member(screen, "ctxtContractPrefix").Text = "CB"
             saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True(2L = CLng(Scalar("select count(*) from ldbo.billprefix")) AndAlso "BB" = Member(screen, "ctxtBillPrefix").Text, String.Join(" | ", saved))
-            Assert.Contains(">BB<", Exported(screen, "ProfileNumber_*.xls"))
+            Assert.Contains(">BB<", Exported(screen, "ProfileNumber_*.xlsx"))
             Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "BX")
             Assert.True("BX" = Member(screen, "ctxtBillPrefix").Text, String.Join(" | ", browsed))
 
