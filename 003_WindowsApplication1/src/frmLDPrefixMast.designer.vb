@@ -289,7 +289,7 @@ Partial Class frmLDPrefixMast
        Me.ctxtSettlement.Properties.Appearance.Options.UseFont = True
        Me.ctxtSettlement.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
        Me.ctxtSettlement.Properties.Mask.EditMask = "[0-9]+"
-       Me.ctxtSettlement.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+       Me.ctxtSettlement.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
        Me.ctxtSettlement.Size = New System.Drawing.Size(235, 20)
        Me.ctxtSettlement.StyleController = Me.LayoutControl1
        Me.ctxtSettlement.TabIndex = 3
