@@ -56,6 +56,7 @@ Partial Public Class frmLDPrefixMast
 
     Sub New()
 
+        InitializeComponent()
         WaitForm.Instance("", Me) = True
         ' Runs in the constructor, so the dropdown data is bound before the form is first shown.
         BindScreenDropdown()
