@@ -68,8 +68,8 @@ Public Class frmLDRegionmaster
         Dim lcFirmCode As String = drCurrent("firm").ToString
         Dim lcRegionCode As String = drCurrent("REGIONCODE").ToString
 
-        ' The record is located by the focused row's firm, with its region code as the value.
-        FindIndex(String.Format("firm='{0}'", lcFirmCode), lcRegionCode, True, True)
+        ' The record is located by the focused row's region code, with its firm as the value.
+        FindIndex(String.Format("regioncode='{0}'", lcRegionCode), lcFirmCode, True, True)
     End Sub
 
 
@@ -326,7 +326,7 @@ Public Class frmLDRegionmaster
                 End If
             End If
 
-            ctxtRegionCode.Text = GetValueFromDRV(Of String)(dtr.Rows(lnRow)("firm"))
+            ctxtRegionCode.Text = GetValueFromDRV(Of String)(dtr.Rows(lnRow)("regioncode"))
             ctxtRegionName.Text = GetValueFromDRV(Of String)(dtr.Rows(lnRow)("regionname"))
             ctxtAdd1.Text = GetValueFromDRV(Of String)(dtr.Rows(lnRow)("add1"))
             ctxtAdd2.Text = GetValueFromDRV(Of String)(dtr.Rows(lnRow)("add2"))
@@ -597,6 +597,7 @@ Public Class frmLDRegionmaster
             FindIndex(String.Format("regioncode='{0}'", lcretarray(3)), lcretarray(0), True, False)
         End If
         RemoveHandler loSearch.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        loSearch.Dispose()
         loSearch = Nothing
     End Sub
 
@@ -619,6 +620,8 @@ Public Class frmLDRegionmaster
 
 
             If .pcBrowRetString Is Nothing Then
+                RemoveHandler frmBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+                .Dispose()
                 Exit Sub
             End If
         End With
@@ -635,6 +638,7 @@ Public Class frmLDRegionmaster
             FindIndex(lcFocusedRegionCode, lcRetArray(0), True, False)
         End If
         RemoveHandler frmBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        frmBrowse.Dispose()
         frmBrowse = Nothing
     End Sub
 
