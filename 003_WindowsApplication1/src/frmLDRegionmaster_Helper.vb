@@ -92,6 +92,7 @@ Public Class frmLDRegionmaster_Helper
         End If
         RemoveHandler lofrmCommonSearch.grConSearch.DataSourceChanged, AddressOf moTerminalForm.grConFirmDetails_DataSourceChanged
 
+        lofrmCommonSearch.Dispose()
         lofrmCommonSearch = Nothing
 
     End Sub
@@ -118,6 +119,8 @@ Public Class frmLDRegionmaster_Helper
         ' A Nothing return string means nothing was chosen, so the method leaves before any
         ' lookup.
         If lofrmCommonBrowse.pcBrowRetString Is Nothing Then
+            RemoveHandler lofrmCommonBrowse.grconBrowse.DataSourceChanged, AddressOf moTerminalForm.grConFirmDetails_DataSourceChanged
+            lofrmCommonBrowse.Dispose()
             Exit Sub
         End If
 
@@ -132,6 +135,7 @@ Public Class frmLDRegionmaster_Helper
 
         RemoveHandler lofrmCommonBrowse.grconBrowse.DataSourceChanged, AddressOf moTerminalForm.grConFirmDetails_DataSourceChanged
 
+        lofrmCommonBrowse.Dispose()
         lofrmCommonBrowse = Nothing
     End Sub
     ''' <summary>
