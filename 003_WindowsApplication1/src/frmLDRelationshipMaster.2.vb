@@ -116,6 +116,7 @@ Partial Public Class frmLDRelationshipMaster
 #Region "Focus Chage"
     Public Overrides Sub FocusRowChanged(ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Dim lcRowvwAllData As DataRow = grVWAllData.GetFocusedDataRow()
+        If lcRowvwAllData Is Nothing Then Return
         Dim lcFirms As String = lcRowvwAllData(cFirmNo).ToString()
         Dim lcRelationCode As String = lcRowvwAllData(cRelationCode).ToString()
         ' Single quotes are doubled so a firm number containing an apostrophe cannot break the
@@ -247,11 +248,13 @@ Partial Public Class frmLDRelationshipMaster
         Dim ldResult As DialogResult = loBrw.ShowDialog(Me)
         ' The browse form leaves pcBrowRetString as Nothing when it closes without a selection.
         If IsNothing(loBrw.pcBrowRetString) Then
+            loBrw.Dispose()
             Exit Sub
         End If
         Dim lapcBrowseArr As String()
         With loBrw
             lapcBrowseArr = Split(loBrw.pcBrowRetString, cColDelim, -1, CompareMethod.Text)
+            loBrw.Dispose()
             loBrw = Nothing
         End With
         ' Part 0 is the relation code and part 1 the firm number. A result with fewer parts loads
@@ -284,6 +287,7 @@ Partial Public Class frmLDRelationshipMaster
             .ShowDialog(Me)
         End With
         Dim lcWherestr() As String = Split(loSearch.pcSearchRetString, cColDelim, -1, CompareMethod.Text)
+        loSearch.Dispose()
         ' Same layout as the browse result: part 0 is the code and part 1 the firm. A cancelled
         ' search yields fewer parts and does nothing.
         If lcWherestr.Count > 1 Then
