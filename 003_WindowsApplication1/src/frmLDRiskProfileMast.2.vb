@@ -132,6 +132,8 @@ Partial Public Class frmLDRiskProfileMast
             End With
         Catch ex As Exception
             LD_ExceptionHandler(ex, Me)
+        Finally
+            lccommonbrowse.Dispose()
         End Try
     End Sub
     Private Sub frmLDRiskProfileMast_pcToolbarForDelete() Handles Me.pcToolbarForDelete
