@@ -259,6 +259,7 @@ Partial Public Class frmLDRiskProfileMast
                 LD_DisplayData(lstr_Split(0).Trim, lstr_Split(1).Trim)
                 dnFillDisplay.Position = oCommonSearchForm.pnNetPosition
             End If
+            oCommonSearchForm.Dispose()
         Catch ex As Exception
             ShowError(ex, Me)
         End Try
