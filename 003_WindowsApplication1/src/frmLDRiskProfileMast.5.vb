@@ -190,7 +190,7 @@ Public Class frmLDRiskProfileMast
     Private Sub frmLDRiskProfileMast_frmExcel() Handles Me.frmExcel
         ' The name is stamped with two-digit day, month, year, hour, minute and second, so two
         ' exports in the same second share a file name.
-        Dim rptname As String = "RiskProfile_" & Now.ToString("ddMMyyHHmmss") & ".xls"
+        Dim rptname As String = "RiskProfile_" & Now.ToString("ddMMyyHHmmss") & ".xlsx"
         Try
             grvwRiskProfileDetails.ExportToXlsx(gcLocalOutPutFolder & "\" & rptname)
             Format_GridExcelfile(gcLocalOutPutFolder & "\" & rptname, "Risk Profile Details", "A1:H8", grvwRiskProfileDetails.Columns.Count, grvwRiskProfileDetails.RowCount, "")
@@ -322,6 +322,7 @@ Public Class frmLDRiskProfileMast
                 mcriskcode = ""
                 If Not mcUact = "D" Then
                     mcriskcode = ctxtRiskCode.Text.ToString.Trim
+                    mcfirmno = ccboFirmnumber.Text.ToString.Trim
                 End If
             End If
             refreshForm()
@@ -363,9 +364,17 @@ Public Class frmLDRiskProfileMast
                     DisplayRecords(moDatatable.Rows(dnFillDisplay.Position)(0).ToString, moDatatable.Rows(dnFillDisplay.Position)(1).ToString)
                 End If
             Else
-                ' After a save, the firm is taken from the focused row of the firm grid, not from
-                ' the combo.
-                DisplayRecords(mcriskcode, grvwFirmDetail.GetRowCellValue(grvwFirmDetail.FocusedRowHandle, "FirmName"))
+                ' After a save, the risk code and firm saved in OnSave are shown and the navigator
+                ' is moved to that row.
+                DisplayRecords(mcriskcode, mcfirmno)
+                For lnpos As Integer = 0 To moDatatable.Rows.Count - 1
+                    If moDatatable.Rows(lnpos)(0).ToString.Trim = mcriskcode And moDatatable.Rows(lnpos)(1).ToString.Trim = mcfirmno Then
+                        dnFillDisplay.Position = lnpos
+                        Exit For
+                    End If
+                Next
+                mcriskcode = ""
+                mcfirmno = ""
             End If
             ccboFirmnumber.Visible = False
             grvwFirmDetail.OptionsBehavior.Editable = False
@@ -676,7 +685,7 @@ Public Class frmLDRiskProfileMast
             ex = lcerrDesc
         End Try
     End Sub
-    Private Sub grvwRiskProfileDetails_KeyDown(sender As Object, e As KeyEventArgs) Handles grvwRiskProfileDetails.KeyDown
+    Private Sub grvwRiskProfileDetails_KeyDown(sender As Object, e As KeyEventArgs) Handles grvwRiskProfileDetails.KeyUp
         Try
             If Not mcUact = "I" And Not mcUact = "U" Then
                 Dim lnrow As Integer

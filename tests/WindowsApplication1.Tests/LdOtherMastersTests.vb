@@ -241,7 +241,7 @@ Public Class LdOtherMastersTests
             Member(screen, "ctxtAFLevelI").Text = "35"
             saved = Toolbar(screen, "brMainMenu", "Save", "Yes", "OK")
             Assert.True("8" = Member(screen, "ctxtRiskCode").Text, String.Join(" | ", saved))
-            Assert.Contains(">35<", Exported(screen, "RiskProfile_*.xls"))
+            Assert.Contains(">35<", Exported(screen, "RiskProfile_*.xlsx"))
             Dim browsed = Toolbar(screen, "brMainMenu", "Browse", "7")
             Assert.True("7" = Member(screen, "ctxtRiskCode").Text, String.Join(" | ", browsed))
 
