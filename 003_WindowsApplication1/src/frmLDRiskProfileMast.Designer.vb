@@ -398,7 +398,7 @@ Partial Class frmLDRiskProfileMast
         Me.ctxtRiskCode.Properties.Appearance.Options.UseFont = True
         Me.ctxtRiskCode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.ctxtRiskCode.Properties.Mask.EditMask = "[0-9A-Za-z]*"
-        Me.ctxtRiskCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.ctxtRiskCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ctxtRiskCode.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtRiskCode.Properties.MaxLength = 3
         Me.ctxtRiskCode.Size = New System.Drawing.Size(458, 20)
