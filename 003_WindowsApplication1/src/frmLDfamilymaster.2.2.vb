@@ -151,8 +151,8 @@ Partial Public Class frmLDfamilymaster
                     ctxtfamilyinterestac.Text = loDataTable1.Rows(0)("CINTERESTCODE").ToString
                     ctxtfamilyomgeoacronym.Text = loDataTable1.Rows(0)("COMGEOACRONYM").ToString
                     ' Any non-zero value checks the box. The column text is compared as a number,
-                    ' so it has to convert to one.
-                    If loDataTable1.Rows(0)("NINSTFAMILY").ToString = 0 Then
+                    ' and Val reads a null column as 0.
+                    If Val(loDataTable1.Rows(0)("NINSTFAMILY").ToString) = 0 Then
                         chkinstitution.CheckState = CheckState.Unchecked
                     Else
                         chkinstitution.CheckState = CheckState.Checked
@@ -173,7 +173,7 @@ Partial Public Class frmLDfamilymaster
                     ctxtEmailID.Text = loDataTable1.Rows(0)("CEMAIL").ToString()
                     ctxtFaxnumber.Text = loDataTable1.Rows(0)("FAX").ToString()
 
-                    If loDataTable1.Rows(0)("NACTIVE").ToString = 0 Then
+                    If Val(loDataTable1.Rows(0)("NACTIVE").ToString) = 0 Then
                         chkActive.CheckState = CheckState.Unchecked
                     Else
                         chkActive.CheckState = CheckState.Checked
@@ -206,10 +206,12 @@ Partial Public Class frmLDfamilymaster
                     loDataTable2 = LD_DataTable(lcSTR, gcUserId, gcUserPass, gcDataString(0), lcERRSTR)
 
                     If Not loDataTable2 Is Nothing Then
-                        ' With no segment rows the grid's data source is not replaced.
+                        ' With no segment rows the grid is bound to the empty view so it shows nothing.
                         If loDataTable2.Rows.Count > 0 Then
                             grconldsegmentinformation.DataSource = loDataTable2.DefaultView
                             SetGridFeatures(grVwldsegmentinformation)
+                        Else
+                            grconldsegmentinformation.DataSource = loDataTable2.DefaultView
                         End If
                     End If
                 End If
