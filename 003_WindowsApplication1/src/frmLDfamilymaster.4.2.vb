@@ -41,9 +41,11 @@ Partial Public Class frmLDfamilymaster
 
             dtfirmname = LD_DataTable(lccustgrid, gcUserId, gcUserPass, gcDataString(0), lcsearch)
 
-            ' When the firm has no segments, the grid keeps whatever source it had before.
+            ' When the firm has no segments, the grid is bound to the empty result.
             If dtfirmname.Rows.Count > 0 Then
 
+                grconldsegmentinformation.DataSource = dtfirmname.DefaultView
+            Else
                 grconldsegmentinformation.DataSource = dtfirmname.DefaultView
             End If
 
