@@ -223,9 +223,9 @@ Partial Public Class frmLDfamilymaster
                     pos = 0
                 Case "Last"
                     pos = dt.Rows.Count - 1
-                Case "NextPage"
+                Case "Next", "NextPage"
                     pos += 1
-                Case "PrevPage"
+                Case "Prev", "PrevPage"
                     pos -= 1
             End Select
 
