@@ -210,6 +210,8 @@ Partial Public Class frmLDfamilymaster
 
         Catch Excep As Exception
             CatchOperations(Excep, Me)
+        Finally
+            loCommonSearch.Dispose()
         End Try
     End Sub
 
@@ -322,9 +324,7 @@ Partial Public Class frmLDfamilymaster
                 moLdcommFunc.LD_EnableChange(Me, False)
                 mcUact = ""
             ElseIf lcAnswer = vbNo Then
-                mcUact = "U"
                 moLdcommFunc.LD_EnableChange(Me, True)
-                mcUact = ""
             ElseIf lcAnswer = vbCancel Then
                 mcUact = ""
                 moLdcommFunc.LD_EnableChange(Me, False)
