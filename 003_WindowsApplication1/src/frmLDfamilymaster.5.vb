@@ -241,7 +241,7 @@ Partial Public Class frmLDfamilymaster
         Try
             ' Validated cannot cancel the focus change, so Focus only moves the user back to the
             ' field.
-            If sender.text.Trim = "" Or sender.EditValue.Trim = "" Then
+            If sender.text.Trim = "" OrElse IsNothing(sender.EditValue) OrElse sender.EditValue.ToString().Trim = "" Then
                 Dim lStrResult As System.Windows.Forms.DialogResult = Global.DevExpress.XtraEditors.XtraMessageBox.Show("Firm Name is Mandatory.", "eStar - " & Me.Text)
                 sender.Focus()
 
@@ -262,6 +262,8 @@ Partial Public Class frmLDfamilymaster
 
             If dtsegmentcode.Rows.Count > 0 Then
                 Me.grconldsegmentinformation.DataSource = dtsegmentcode.DefaultView
+            Else
+                Me.grconldsegmentinformation.DataSource = Nothing
             End If
             ' The branch list is reloaded for the newly chosen firm by calling its HandleCreated
             ' handler directly.
