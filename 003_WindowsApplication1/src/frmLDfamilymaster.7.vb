@@ -214,6 +214,8 @@ Partial Public Class frmLDfamilymaster
             End If
         Catch ex As Exception
             gb_Exceptionhandler(ex, Me)
+        Finally
+            frmFind_1.Dispose()
         End Try
 
     End Sub
