@@ -99,21 +99,6 @@ Partial Public Class frmLDfamilymaster
                 Return
             End If
 
-            If ctxtfamilyadd2.Text = "" Then
-                Dim reply4 As DialogResult
-                reply4 = XtraMessageBox.Show("Please enter Address Line 2 in " & Me.Text)
-                ctxtfamilyadd2.Focus()
-                Return
-            End If
-
-            If ctxtfamilyadd3.Text = "" Then
-
-                Dim reply4 As DialogResult
-                reply4 = XtraMessageBox.Show("Please enter Address Line 3 in " & Me.Text)
-                ctxtfamilyadd3.Focus()
-                Return
-            End If
-
             If ctxtfamilycity.Text = "" Then
                 Dim reply4 As DialogResult
                 reply4 = XtraMessageBox.Show("Please enter City in " & Me.Text)
@@ -244,7 +229,6 @@ Partial Public Class frmLDfamilymaster
                 LD_EnableChange(Me, True)
 
 
-                gstrgridstatus = ""
                 Return
 
 
