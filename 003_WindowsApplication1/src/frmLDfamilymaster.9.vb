@@ -125,6 +125,7 @@ Partial Public Class frmLDfamilymaster
                     Dim msg As DialogResult
                     msg = XtraMessageBox.Show("Invalid PAN Format!!!", " ")
 
+                    e.Cancel = True
                     sender.Focus()
 
                     Exit Sub
@@ -176,6 +177,8 @@ Partial Public Class frmLDfamilymaster
 
         Catch ex As Exception
             LD_ExceptionHandler(ex, Nothing)
+        Finally
+            poFrmCommonSearch.Dispose()
         End Try
     End Sub
 
