@@ -1122,7 +1122,7 @@ Partial Class frmLDfamilymaster
         Me.GridColumn4.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GridColumn4.AppearanceHeader.Options.UseFont = True
         Me.GridColumn4.Caption = "Postal Code"
-        Me.GridColumn4.FieldName = "varfamilycountry"
+        Me.GridColumn4.FieldName = "varfamilypin"
         Me.GridColumn4.Name = "GridColumn4"
         Me.GridColumn4.Visible = True
         Me.GridColumn4.VisibleIndex = 7
@@ -1135,7 +1135,7 @@ Partial Class frmLDfamilymaster
         Me.GridColumn9.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GridColumn9.AppearanceHeader.Options.UseFont = True
         Me.GridColumn9.Caption = "State"
-        Me.GridColumn9.FieldName = "varfamilypin"
+        Me.GridColumn9.FieldName = "varfamilystate"
         Me.GridColumn9.Name = "GridColumn9"
         Me.GridColumn9.Visible = True
         Me.GridColumn9.VisibleIndex = 8
@@ -1148,7 +1148,7 @@ Partial Class frmLDfamilymaster
         Me.GridColumn10.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GridColumn10.AppearanceHeader.Options.UseFont = True
         Me.GridColumn10.Caption = "Country"
-        Me.GridColumn10.FieldName = "varfamilystate"
+        Me.GridColumn10.FieldName = "varfamilycountry"
         Me.GridColumn10.Name = "GridColumn10"
         Me.GridColumn10.Visible = True
         Me.GridColumn10.VisibleIndex = 9
@@ -1187,7 +1187,7 @@ Partial Class frmLDfamilymaster
         Me.GridColumn13.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GridColumn13.AppearanceHeader.Options.UseFont = True
         Me.GridColumn13.Caption = "Omgeo Acronym"
-        Me.GridColumn13.FieldName = "vardepositinterestac"
+        Me.GridColumn13.FieldName = "varomgeoacronym"
         Me.GridColumn13.Name = "GridColumn13"
         Me.GridColumn13.Visible = True
         Me.GridColumn13.VisibleIndex = 12
@@ -1200,7 +1200,7 @@ Partial Class frmLDfamilymaster
         Me.GridColumn14.AppearanceHeader.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GridColumn14.AppearanceHeader.Options.UseFont = True
         Me.GridColumn14.Caption = "Interest Account"
-        Me.GridColumn14.FieldName = "varomgeoacronym"
+        Me.GridColumn14.FieldName = "vardepositinterestac"
         Me.GridColumn14.Name = "GridColumn14"
         Me.GridColumn14.Visible = True
         Me.GridColumn14.VisibleIndex = 13
