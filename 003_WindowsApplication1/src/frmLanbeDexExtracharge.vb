@@ -145,6 +145,7 @@ Public Class frmLanbeDexExtracharge : Inherits FrmLdBase
 
         If lnQuerySeq.Equals(3) Then
             Dim lcSearchQuery As String = moLdmasterdetails.getLDExtracharge(gcWork, 1, "", "", gcLogin, gcEncrypt)
+            Return lcSearchQuery
         Else
             Dim lcDisplayQuery As String = moLdmasterdetails.getLDExtracharge(gcWork, 1, "", "", gcLogin, gcEncrypt)
             Return lcDisplayQuery
@@ -467,6 +468,8 @@ Public Class frmLanbeDexExtracharge : Inherits FrmLdBase
         Dim lcQueryString As String = String.Empty
         If trySave(lcQueryString) Then
             CommonAfterOperation(Me.grVwFirmDetails)
+        Else
+            Exit Sub
         End If
 
         If Not lcQueryString.Equals(String.Empty) Then
@@ -520,6 +523,7 @@ Public Class frmLanbeDexExtracharge : Inherits FrmLdBase
         End With
         ' The search returns "firm|code". Fewer than two parts means nothing was picked.
         larrSplit = Split(frmCmSearchObj.pcSearchRetString, "|")
+        frmCmSearchObj.Dispose()
 
         If larrSplit.Count > 1 Then
             FindIndex(String.Format("FCCODE = '{0}'", larrSplit(1)), larrSplit(0), True, False)
@@ -547,6 +551,7 @@ Public Class frmLanbeDexExtracharge : Inherits FrmLdBase
             End If
 
         End With
+        lcFrmBrowse.Dispose()
     End Sub
 #Region " IZensatroOperation Implementation "
     Public Sub frmAdd() Implements IZensatroOperation.frmAdd
