@@ -181,7 +181,7 @@ Partial Public Class FrmLdDirectClientMaster
                     lcFirmNumber = lcFirmNumber & grVwFirm.GetRowCellValue(liRow, "FirmNumber").ToString() & ","
                 End If
             Next
-            If mcUact = "I" Then
+            If mcUact <> "D" Then
                 WaitForm.Instance("Saving...", Me) = True
             Else
                 WaitForm.Instance("Deleting...", Me) = True
@@ -205,9 +205,9 @@ Partial Public Class FrmLdDirectClientMaster
                 .Add("icmainclientcode¥I¥C¥" & leMainClientCode.Text)
                 .Add("icuact¥I¥C¥" & mcUact)
             End With
-            WaitForm.Instance("Loading...", Nothing) = False
             lcResult = ""
             lcResult = CStr(ModDataCall.LD_ExecProcedure("ZENSATRO.sp_directclientmaster", loParam, gcUserId, gcUserPass, gcDataString(0), 1))
+            WaitForm.Instance("Loading...", Nothing) = False
             ' The procedure returns a status code in the first two characters and the message from
             ' index 3 on. Only "99" counts as success and refreshes the screen; any other code
             ' shows the message and leaves the form in its current mode.
