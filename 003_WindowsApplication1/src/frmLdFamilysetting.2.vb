@@ -235,11 +235,14 @@ Partial Public Class frmLdFamilysetting
                     ' untouched.
                     Dim arr() As String = Split(mHelpasperdebytr.pcSearchRetString, "~")
                     ctxtfamilycode.Text = arr(1).ToString
+                    lblfamilyname.Visible = True
                     lblfamilyname.Text = arr(0).ToString
                 End If
             End If
         Catch ex As Exception
             ShowErrorMessage(ex, Me)
+        Finally
+            mHelpasperdebytr.Dispose()
         End Try
     End Sub
     Private Sub ctxtbranchcode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtbranchcode.KeyDown
@@ -264,6 +267,8 @@ Partial Public Class frmLdFamilysetting
             End If
         Catch ex As Exception
             ShowErrorMessage(ex, Me)
+        Finally
+            mHelpasperdebytr.Dispose()
         End Try
     End Sub
 
