@@ -24,7 +24,7 @@ Partial Public Class frmLdFamilysetting
     Private Sub ctxtintroducercode_KeyDown(sender As System.Object, e As KeyEventArgs) Handles ctxtintroducercode.KeyDown
         ' F2 opens the common search for end users in the selected firm and copies the chosen code
         ' and name back.
-        Dim objSearch As New frmCommonSearch
+        Dim objSearch As frmCommonSearch = Nothing
         Dim retArry() As String
 
         Try
@@ -38,6 +38,7 @@ Partial Public Class frmLdFamilysetting
                 ' If no firm is selected, EditValue is Nothing and ToString throws. The Catch
                 ' reports it and no dialog opens.
                 psSearchCondi = leldfirmname.EditValue.ToString
+                objSearch = New frmCommonSearch
                 Dim dr As DialogResult = objSearch.ShowDialog(Me)
                 ' Only psSearchParm is cleared after the dialog. psSearchCondi and pcSearchCode
                 ' keep their values for later searches and lookups.
@@ -55,11 +56,13 @@ Partial Public Class frmLdFamilysetting
 
         Catch ex As Exception
             HandleException(ex, Me)
+        Finally
+            If objSearch IsNot Nothing Then objSearch.Dispose()
         End Try
     End Sub
 
     Private Sub ctxtdealercode_KeyDown(sender As System.Object, e As KeyEventArgs) Handles ctxtdealercode.KeyDown
-        Dim objSearch As New frmCommonSearch
+        Dim objSearch As frmCommonSearch = Nothing
         Dim retArry() As String
         Try
             If txtbranchchange = "" Then Exit Sub
@@ -71,6 +74,7 @@ Partial Public Class frmLdFamilysetting
                 ' lookups pass it as typed.
                 pcSearchCode = UCase(ctxtbranchcode.Text)
 
+                objSearch = New frmCommonSearch
                 Dim dr As DialogResult = objSearch.ShowDialog(Me)
                 psSearchParm = ""
                 If objSearch.pcSearchRetString <> "" Then
@@ -83,11 +87,13 @@ Partial Public Class frmLdFamilysetting
 
         Catch ex As Exception
             HandleException(ex, Me)
+        Finally
+            If objSearch IsNot Nothing Then objSearch.Dispose()
         End Try
     End Sub
 
     Private Sub ctxtregionalcode_KeyDown(sender As System.Object, e As KeyEventArgs) Handles ctxtregionalcode.KeyDown
-        Dim objSearch As New frmCommonSearch
+        Dim objSearch As frmCommonSearch = Nothing
         Dim retArry() As String
         Try
             If txtbranchchange = "" Then
@@ -97,11 +103,12 @@ Partial Public Class frmLdFamilysetting
 
                 psSearchParm = GetSearchString(clsFinder.SearchType.Regional)
                 psSearchCondi = leldfirmname.EditValue.ToString
-                ' The regional search is narrowed by the zonal code, and the regional validation
-                ' reads it back through pcSearchCode.
+                ' The regional search is narrowed by the zonal code, as is the regional
+                ' validation.
                 pcSearchCode = ctxtzonalcode.Text
 
 
+                objSearch = New frmCommonSearch
                 Dim dr As DialogResult = objSearch.ShowDialog(Me)
                 psSearchParm = ""
                 If objSearch.pcSearchRetString <> "" Then
@@ -114,11 +121,13 @@ Partial Public Class frmLdFamilysetting
 
         Catch ex As Exception
             HandleException(ex, Me)
+        Finally
+            If objSearch IsNot Nothing Then objSearch.Dispose()
         End Try
     End Sub
 
     Private Sub ctxtzonalcode_KeyDown(sender As System.Object, e As KeyEventArgs) Handles ctxtzonalcode.KeyDown
-        Dim objSearch As New frmCommonSearch
+        Dim objSearch As frmCommonSearch = Nothing
         Dim retArry() As String
 
         Try
@@ -133,6 +142,7 @@ Partial Public Class frmLdFamilysetting
                 psSearchParm = GetSearchString(clsFinder.SearchType.Zonal)
                 psSearchCondi = leldfirmname.EditValue.ToString
 
+                objSearch = New frmCommonSearch
                 Dim dr As DialogResult = objSearch.ShowDialog(Me)
                 psSearchParm = ""
                 If objSearch.pcSearchRetString <> "" Then
@@ -145,6 +155,8 @@ Partial Public Class frmLdFamilysetting
 
         Catch ex As Exception
             HandleException(ex, Me)
+        Finally
+            If objSearch IsNot Nothing Then objSearch.Dispose()
         End Try
     End Sub
 
@@ -168,6 +180,7 @@ Partial Public Class frmLdFamilysetting
         If ctxtbranchcode.Text.Trim = "" Then
             DevExpress.XtraEditors.XtraMessageBox.Show("Kindly enter the branch code, branch code cannot be empty", "Warning - " & Me.Text)
             ctxtbranchcode.Focus()
+            Exit Sub
         End If
         Try
             pintRecordValue = pLDMaster.getLDFamilysetting(pubSLNO, 1, ctxtbranchcode.Text, leldfirmname.EditValue.ToString.Trim, "", "", "", "", "", "", pGnCustcode)
@@ -365,10 +378,8 @@ Partial Public Class frmLdFamilysetting
             If txtbranchchange = "" Then
                 Exit Sub
             End If
-            ' pcSearchCode is not set in this method. It holds whatever the last F2 search left
-            ' there: the zonal code from the regional search, or the upper-cased branch code from
-            ' the dealer search.
-            pintRecordValue = pLDMaster.getLDFamilysetting(pubSLNO, 26, "", leldfirmname.EditValue.ToString.Trim, "", "", "", pcSearchCode, "", ctxtregionalcode.Text, pGnCustcode)
+            ' The lookup is narrowed by the zonal code on screen, as in the regional search.
+            pintRecordValue = pLDMaster.getLDFamilysetting(pubSLNO, 26, "", leldfirmname.EditValue.ToString.Trim, "", "", "", ctxtzonalcode.Text, "", ctxtregionalcode.Text, pGnCustcode)
             pds = ModPublic.GetXMLDataSet(pintRecordValue, gconmaxlevel, gconMastTableName, conSorkey(0), perrString, pGnCustcode)
             If Not pds Is Nothing Then
                 If pds.Rows.Count > 0 Then
