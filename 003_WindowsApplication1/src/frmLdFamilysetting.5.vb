@@ -33,6 +33,8 @@ Partial Public Class frmLdFamilysetting
             End If
         Catch ex As Exception
             HandleException(ex, Me)
+        Finally
+            frmCommnSearch.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -121,6 +123,9 @@ Partial Public Class frmLdFamilysetting
             End If
             dt_ldfamilysetting2 = Nothing
             'for dedicated and shared firms fill the details
+            grconldsubbrk1and2.DataSource = Nothing
+            grConldsubbrk3and4.DataSource = Nothing
+            grConexchbase.DataSource = Nothing
             sql = gobjZENSATROPincode.getLDFamilysetting(gsccmownerid, 8, "", psbranchcode, "", "", psccmfamilyID.Trim, "", "", "", gnLDDealerID)
             dt_ldfamilysetting2 = gobjLdCCMITR.FillgridView(sql, gSsCmpCode, gsCustID, gSaFyear(0), strLdmsg, gnLDDealerID)
             If dt_ldfamilysetting2 IsNot Nothing Then
@@ -251,6 +256,8 @@ Partial Public Class frmLdFamilysetting
             DNFillDisplay.Position = frmsearch.pnNetPosition
         Catch ex As Exception
             HandleException(ex, Me)
+        Finally
+            frmsearch.Dispose()
         End Try
     End Sub
     ''' <summary>
