@@ -65,7 +65,7 @@ Partial Public Class frmLdFamilysetting
 
         Dim LDcommonfuntionLocal As New LDcommonFunctions
         Try
-            If XtraMessageBox.Show(LDGlobalResourcesObj.GetValue("Alert.cptReset"), LDGlobalResourcesObj.GetValue("Alert.msgReset") + Me.Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then
+            If XtraMessageBox.Show(LDGlobalResourcesObj.GetValue("Alert.msgReset") + Me.Text, LDGlobalResourcesObj.GetValue("Alert.cptReset"), MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 Mode = ""
                 LDcommonfuntionLocal.LD_ClearControls(Me)
                 Me.LDcommonfuntionObj.LD_EnableChange(Me, False)
@@ -77,9 +77,9 @@ Partial Public Class frmLdFamilysetting
                     ' hidden and all others shown.
                     If Not item.Visibility.ToString = "" Then
                         If item.Visibility = XtraBarsValue.Exceptconfig Then
-                            item.Visibility = False
+                            item.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
                         Else
-                            item.Visibility = True
+                            item.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
                         End If
                     End If
                 Next
