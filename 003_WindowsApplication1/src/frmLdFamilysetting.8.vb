@@ -162,7 +162,7 @@ Partial Public Class frmLdFamilysetting
             If grVwldsubbrk3and4.DataSource Is Nothing Then
                 Exit Sub
             End If
-            If grVwldsubbrk1and2.FocusedRowHandle < 0 Then
+            If grVwldsubbrk3and4.FocusedRowHandle < 0 Then
                 Exit Sub
             End If
             If e.PrevFocusedColumn.FieldName = "bq_sort2subbrk" Then
