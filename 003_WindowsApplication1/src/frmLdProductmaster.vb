@@ -403,8 +403,9 @@ Partial Public Class frmLdProductmaster
         lsLDProduct.Add("@cEQProdCode=" & ntxtEquateProdCode.Text.Trim)
         lsResultstring = moCCMTran.execute_SP("cmdm_GetIns_LDPRODMAST", _
                                                      lsLDProduct, gscLdCmd, goLDCon, gsDbInfo(0), 1L)
-        If lsResultstring.Substring(0, 2) = "UNIQUE KEY" Then
-            lsSplitVariable = Split(lsResultstring, gcTab)
+        ' The procedure's reply starts with "99" when it is done, its message after "~".
+        If lsResultstring.Substring(0, 2) = "99" Then
+            lsSplitVariable = Split(lsResultstring, "~")
             psMsg = lsSplitVariable(1).Trim
         Else
             If lsResultstring.StartsWith("MSG") Then

@@ -604,7 +604,7 @@ Public Class LdGeneralMastersTests
     End Sub
 
     ' The product master (issue 65, db/182) opens on its builder's tables with no message and keeps a product for both
-    ' firms through cmdm_GetIns_LDPRODMAST; it shows the procedure's reply as it stands (README).
+    ' firms through cmdm_GetIns_LDPRODMAST; it shows the message after the reply's "99~".
     <Fact>
     Public Sub ProductMasterSavesAProductForBothFirms()
         Dim menu = LoggedInMenu()
@@ -617,7 +617,7 @@ Public Class LdGeneralMastersTests
             Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
             Field(screen, "ntxtProductCode").Text = "77"
             Field(screen, "ctxtProductName").Text = "EQUITY CASH"
-            Assert.Contains("ZENSATRO - Product Master: 99~Saved Successfully.", Click(screen, "Save", "Yes"))
+            Assert.Contains("ZENSATRO - Product Master: Saved Successfully.", Click(screen, "Save", "Yes"))
             Assert.Equal(2L, CLng(Scalar("select count(*) from ldprodmast where ccodeno = '77' and cproddesc = 'EQUITY CASH'")))
         Finally
             For Each f In menu.MdiChildren
