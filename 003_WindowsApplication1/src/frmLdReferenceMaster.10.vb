@@ -15,7 +15,7 @@ Partial Public Class frmLdReferenceMaster
     Private Sub leTaxPayReason5_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles leTaxPayReason5.Validating, leTaxPayReason4.Validating, leTaxPayReason3.Validating, leTaxPayReason2.Validating, leTaxPayReason1.Validating
         ' Only reason code 99 unlocks the matching remark box. Any other code clears the remark
         ' and locks it, so a stale remark never stays with a changed reason.
-        If sender.EditValue.Trim = "99" Then
+        If Convert.ToString(CObj(sender.EditValue)).Trim = "99" Then
             ' Each lookup is paired with its remark box by control name, so renaming a lookup
             ' breaks this pairing without any error.
             If sender.Name = "leTaxPayReason1" Then
