@@ -71,7 +71,7 @@ Partial Public Class frmLdReferenceMaster : Inherits FrmLdBase : Implements IZen
 
             If Not pFirmNo Is Nothing Then
                 Dim FirmSelected = (From r In oDataTable.Rows.Cast(Of Object)()
-                                    Where r("Id") Is pFirmNo
+                                    Where r("Id").ToString() = pFirmNo
                                     Select r).ToList()
                 ' When nothing matches, the first row is shown.
                 If FirmSelected.Count > 0 Then
