@@ -55,9 +55,9 @@ Partial Public Class frmLdReferenceMaster
         ' repeats the same rule, so change both together.
         lblDirectorId.Visibility = IIf(leDesignation.Text = resCCM("lblFather") Or leDesignation.Text = resCCM("lbl_Director"), DevExpress.XtraLayout.Utils.LayoutVisibility.Always, DevExpress.XtraLayout.Utils.LayoutVisibility.Never)
         layctrlItmDirectorId.Visibility = IIf(leDesignation.Text = resCCM("lblFather") Or leDesignation.Text = resCCM("lbl_Director"), DevExpress.XtraLayout.Utils.LayoutVisibility.Always, DevExpress.XtraLayout.Utils.LayoutVisibility.Never)
-        ' The director ID text is cleared whenever this runs with the field visible, so even an
-        ' already visible field is emptied.
-        If lblDirectorId.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always Then
+        ' The director ID text is cleared whenever this runs with the field hidden, so an entered
+        ' or loaded value in a visible field is kept.
+        If lblDirectorId.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never Then
             ctxtDirectorId.Text = String.Empty
         End If
     End Sub
