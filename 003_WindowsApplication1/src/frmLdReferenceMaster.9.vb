@@ -82,9 +82,9 @@ Partial Public Class frmLdReferenceMaster
         ' Today has no time of day, so a date of birth equal to today's date does not warn.
         tday = Today
         If dtxtDateOfBirth.DateTime > tday Then
-            ' This only warns: e.Cancel is never set, so the date is kept and focus moves on
-            ' whichever button is pressed.
+            ' OK keeps the date and lets focus move on; Cancel keeps focus in the field.
             msgDOBerror = XtraMessageBox.Show("Caution DOB Field Greater Than Today's Date.", "LD CCM - " & Text, MessageBoxButtons.OKCancel)
+            If msgDOBerror = DialogResult.Cancel Then e.Cancel = True
             Exit Sub
         Else
         End If
