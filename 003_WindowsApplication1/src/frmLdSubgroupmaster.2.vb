@@ -71,8 +71,8 @@ Partial Public Class frmLdSubgroupmaster
             ' Without pFirmNo, or when no row has that FirmNo, the first row is used. FirmNo is
             ' looked up on each row at run time.
             If pFirmNo IsNot Nothing Then
-                Dim queryresult = From dtStockIssueToShop In strDataSet.Rows.Cast(Of Object)() _
-                                 Where dtStockIssueToShop.FirmNo = pFirmNo Select dtStockIssueToShop
+                Dim queryresult = From dtStockIssueToShop In strDataSet.Rows.Cast(Of DataRow)() _
+                                 Where dtStockIssueToShop("FirmNo").ToString() = pFirmNo Select dtStockIssueToShop
                 Dim myResult = queryresult.ToList()
                 If myResult.Count > 0 Then
                     rowNum = strDataSet.Rows.IndexOf(CType(myResult(0), DataRow))
@@ -103,7 +103,7 @@ Partial Public Class frmLdSubgroupmaster
             intrAcc = (LD_NullCheck(Of String)(strDataSet.Rows(rowNum)(CCMColName.LdInterestAc)))
             ' fillInterestAc also resets its EditValue, so the saved account is set only after the
             ' refill.
-            fillInterestAc(str, intrAcc)
+            fillInterestAc(str, Branch, intrAcc)
             leInterestAc.EditValue = intrAcc
             leInterestAc.Text = intrAcc
             SetSelect(strDataSet, grVwFirmDetails)
@@ -251,7 +251,7 @@ Partial Public Class frmLdSubgroupmaster
             Dim PinCodInd As Integer = .Add(CCMColName.ldsubgrppin & Equal & ntxtPinCode.Text)
             Dim StateInd As Integer = .Add(CCMColName.State & Equal & SubGroupCriteria.TxtEditState.Text.Trim)
             Dim countryInd As Integer = .Add(CCMColName.Country & Equal & SubGroupCriteria.TxtEditCountry.Text.Trim)
-            .Add(CCMColName.Firms & Equal & leInterestAc.EditValue)
+            .Add(CCMColName.LdInterestAc & Equal & leInterestAc.EditValue)
             .Add(NEW_ID & mCucat)
         End With
 
