@@ -219,7 +219,7 @@ Partial Public Class frmLdSubgroupmaster
         End If
 
         Dim lsSubGrpNo As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, "SUB_GROUPNO")
-        Dim txt As String = ctxtSubGrpCode.Text
+        Dim txt As String = Convert.ToString(grVwFirmDetails.GetRowCellValue(e.RowHandle, "FIRMNUMBER"))
         FindIndex(String.Format("FIRMNUMBER = '{0}'", txt), lsSubGrpNo, False, True)
     End Sub
 
@@ -329,7 +329,7 @@ Partial Public Class frmLdSubgroupmaster
     End Sub
 
     Private Sub leInterestAc_MouseWheel(sender As Object, e As MouseEventArgs) Handles leInterestAc.MouseWheel
-        If leBranch.IsPopupOpen Then Exit Sub
+        If leInterestAc.IsPopupOpen Then Exit Sub
         If ValidateFinancialSubGroup("Branch") = False Then
             DevExpress.Utils.DXMouseEventArgs.GetMouseArgs(e).Handled = True
             Exit Sub
