@@ -744,24 +744,24 @@ Partial Class frmLdSubgroupmaster
         'SimpleLabelItem4
         '
         Me.SimpleLabelItem4.AllowHotTrack = False
-        Me.SimpleLabelItem4.CustomizationFormText = "State"
+        Me.SimpleLabelItem4.CustomizationFormText = "Pin Code"
         Me.SimpleLabelItem4.Location = New System.Drawing.Point(380, 78)
         Me.SimpleLabelItem4.Name = "SimpleLabelItem4"
         Me.SimpleLabelItem4.Padding = New DevExpress.XtraLayout.Utils.Padding(13, 3, 2, 2)
         Me.SimpleLabelItem4.Size = New System.Drawing.Size(97, 26)
-        Me.SimpleLabelItem4.Text = "State"
+        Me.SimpleLabelItem4.Text = "Pin Code"
         Me.SimpleLabelItem4.TextAlignMode = CType(1, DevExpress.XtraLayout.TextAlignModeItem)
         Me.SimpleLabelItem4.TextSize = New System.Drawing.Size(61, 16)
         '
         'SimpleLabelItem9
         '
         Me.SimpleLabelItem9.AllowHotTrack = False
-        Me.SimpleLabelItem9.CustomizationFormText = "Pin Code"
+        Me.SimpleLabelItem9.CustomizationFormText = "State"
         Me.SimpleLabelItem9.Location = New System.Drawing.Point(0, 104)
         Me.SimpleLabelItem9.Name = "SimpleLabelItem9"
         Me.SimpleLabelItem9.Padding = New DevExpress.XtraLayout.Utils.Padding(13, 3, 2, 2)
         Me.SimpleLabelItem9.Size = New System.Drawing.Size(162, 26)
-        Me.SimpleLabelItem9.Text = "Pin Code"
+        Me.SimpleLabelItem9.Text = "State"
         Me.SimpleLabelItem9.TextAlignMode = CType(1, DevExpress.XtraLayout.TextAlignModeItem)
         Me.SimpleLabelItem9.TextSize = New System.Drawing.Size(40, 16)
         '
