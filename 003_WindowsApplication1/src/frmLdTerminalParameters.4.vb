@@ -62,7 +62,7 @@ Partial Public Class FrmLdTerminalParameters
 
     Private Sub grVwTerminalParam_FocusedRowChanged(sender As System.Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwTerminalParam.FocusedRowChanged
         Try
-            Dim f As String = CStr(grVwTerminalParam.GetFocusedDataSourceRowIndex())
+            Dim f As Integer = grVwTerminalParam.FocusedRowHandle
             If f >= 0 Then
                 FillData(CStr(grVwTerminalParam.GetRowCellValue(f, "PRM_TERMINAL")), CStr(grVwTerminalParam.GetRowCellValue(f, "FIRM_NO")))
             End If
@@ -83,7 +83,7 @@ Partial Public Class FrmLdTerminalParameters
                 For inti As Integer = 0 To GrVwFirmNumber.RowCount - 1
                     If GrVwFirmNumber.GetRowCellValue(inti, "FN_STATUS") = 1 Then
 
-                        strfirmNo += dtBindFirmNos.Rows(inti)("FIRM_NO").ToString + ","
+                        strfirmNo += dtBindFirmNos.Rows(GrVwFirmNumber.GetDataSourceRowIndex(inti))("FIRM_NO").ToString + ","
                     End If
 
                 Next
@@ -91,11 +91,12 @@ Partial Public Class FrmLdTerminalParameters
                 Dim strQry As String = ""
                 Dim strSQLError As String = ""
                 Dim dtExists As New DataTable
-                strQry = "SELECT * FROM LD_TRANSACTION_PARAM WHERE FIRM_NO in ( " + strfirmNo + "'" & LeExchange.EditValue & "')"
+                strQry = "SELECT * FROM LD_TRANSACTION_PARAM WHERE FIRM_NO in ( " + strfirmNo + "'" & LeExchange.EditValue & "') AND PRM_TERMINAL = '" & cTxtTerminalNo.Text.Replace("'", "''") & "'"
                 dtExists = clsSQL.ExecuteQuery(strQry, DBConnectionString, DB_Schema, DB_Type(0), strSQLError, Nothing)
                 If Not dtExists Is Nothing Then
                     If dtExists.Rows.Count > 0 Then
                         Call objToolTip.ShowToolTip(cTxtTerminalNo, "Duplicate Terminal No ", SystemIcons.Exclamation.ToBitmap(), ToolTipLocation.LeftCenter, True)
+                        e.Cancel = True
                         cTxtTerminalNo.Focus()
                     End If
                 End If
