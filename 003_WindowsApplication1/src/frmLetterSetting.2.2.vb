@@ -666,7 +666,7 @@ Partial Public Class frmLetterSetting
             Dim lcpath As String = ""
             ' If no firm is chosen, lcpath stays empty, File.Exists returns False and the
             ' missing-file message is shown.
-            If leFirmName.EditValue.ToString().Trim() <> "" Then
+            If leFirmName.EditValue IsNot Nothing AndAlso leFirmName.EditValue.ToString().Trim() <> "" Then
                 lcfirmname = leFirmName.EditValue.ToString().Trim()
                 lcpath = gcApplPath + "\" + "lettersetting\header" + lcfirmname + ".txt"
             End If
@@ -681,26 +681,30 @@ Partial Public Class frmLetterSetting
             ' The file is read as Windows-1252, so it must be written with the same encoding.
             loRead = New StreamReader(lcpath, System.Text.Encoding.GetEncoding(1252))
 
-            Do
-                lcString = loRead.ReadLine()
-                If lcString Is Nothing Then
-                    Exit Do
-                End If
-                If lcString.Substring(0, 1) = "," Then
-                    Exit Do
-                End If
-
-
-                If lcString Is Nothing = False Then
-                    If lcString.ToString.Trim = 1 Then
-                        grvwSetting.SetRowCellValue(lnOrderNum, "Select", 1)
-                    Else
-                        grvwSetting.SetRowCellValue(lnOrderNum, "Select", 0)
+            Try
+                Do
+                    lcString = loRead.ReadLine()
+                    If lcString Is Nothing Then
+                        Exit Do
                     End If
-                    lnOrderNum = lnOrderNum + 1
-                End If
-            Loop Until lcString Is Nothing
-            loRead.Close()
+                    If lcString.StartsWith(",") Then
+                        Exit Do
+                    End If
+
+
+                    If lcString Is Nothing = False Then
+                        Dim lnValue As Double
+                        If Double.TryParse(lcString.Trim(), lnValue) AndAlso lnValue = 1 Then
+                            grvwSetting.SetRowCellValue(lnOrderNum, "Select", 1)
+                        Else
+                            grvwSetting.SetRowCellValue(lnOrderNum, "Select", 0)
+                        End If
+                        lnOrderNum = lnOrderNum + 1
+                    End If
+                Loop Until lcString Is Nothing
+            Finally
+                loRead.Close()
+            End Try
 
 
             ' For menu 16, rows 6 through 19 are always cleared after the file is read. For
