@@ -189,6 +189,8 @@ Partial Public Class frmLetterSetting
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            If objreader IsNot Nothing Then objreader.Close()
         End Try
     End Sub
 
@@ -250,6 +252,8 @@ Partial Public Class frmLetterSetting
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            If objreader IsNot Nothing Then objreader.Close()
         End Try
     End Sub
 
@@ -305,6 +309,8 @@ Partial Public Class frmLetterSetting
             objreader.Close()
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            If objreader IsNot Nothing Then objreader.Close()
         End Try
     End Sub
 
