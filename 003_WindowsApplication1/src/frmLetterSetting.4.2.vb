@@ -116,6 +116,7 @@ Partial Public Class frmLetterSetting
                     ' File number 1 is reused for each file in turn, so each FileClose has to run
                     ' before the next FileOpen.
                     FileOpen(1, l_FullFilename, OpenMode.Append)
+                    Try
                     For jnLoopCount As Integer = 0 To grvwCompliance.RowCount - 1
                         tmpLine = ""
                         ' Each line is "SrNo,Name,EmailID,ContactNo.,Segments". Values must not
@@ -131,7 +132,9 @@ Partial Public Class frmLetterSetting
                     ' The ",,,," line has no line break and marks the end of the data. Every
                     ' loader stops at the first line that starts with a comma.
                     Print(1, ",,,,")
+                    Finally
                     FileClose(1)
+                    End Try
                 End If
 
                 l_FullFilename = gcApplPath & "\lettersetting\DPDetails" & l_fileName & ".txt"
@@ -157,7 +160,8 @@ Partial Public Class frmLetterSetting
 
                 If Not File.Exists(l_FullFilename) Then
                     File.Create(l_FullFilename).Dispose()
-                Else
+                End If
+                If File.Exists(l_FullFilename) Then
                     Kill(l_FullFilename)
                     FileOpen(1, l_FullFilename, OpenMode.Append)
                     For jnLoopCount As Integer = 0 To grvwLinks.RowCount - 1
@@ -180,7 +184,8 @@ Partial Public Class frmLetterSetting
 
                 If Not File.Exists(l_FullFilename) Then
                     File.Create(l_FullFilename).Dispose()
-                Else
+                End If
+                If File.Exists(l_FullFilename) Then
                     Kill(l_FullFilename)
                     FileOpen(1, l_FullFilename, OpenMode.Append)
                     For jnLoopCount As Integer = 0 To grvwSetting.RowCount - 1
@@ -298,6 +303,7 @@ Partial Public Class frmLetterSetting
             ' Code page 1252 is used for every settings file. header.txt has no existence check,
             ' so a missing file throws into CatchOperations.
             fs1 = New StreamReader(filepath, System.Text.Encoding.GetEncoding(1252))
+            Try
             l_rowcount = 0
             Do
                 tmpstrline = fs1.ReadLine()
@@ -316,7 +322,9 @@ Partial Public Class frmLetterSetting
                     l_rowcount = l_rowcount + 1
                 End If
             Loop Until tmpstrline Is Nothing
+            Finally
             fs1.Close()
+            End Try
 
             ' For menu 16, rows 6 through 19 (14 rows) are cleared whatever the file says.
             If mnMenuIndex = 16 Then
