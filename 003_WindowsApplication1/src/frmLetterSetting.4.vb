@@ -117,7 +117,7 @@ Partial Public Class frmLetterSetting
 
             Next
 
-            lsSQL = lsSQL.Substring(0, Trim(lsSQL).ToString.Length - 1)
+            If Not lsSQL.EndsWith("<br>") Then lsSQL = lsSQL.Substring(0, Trim(lsSQL).ToString.Length - 1)
             lsSQL = lsSQL & "<br>"
             mcletter = New clsletter
 
@@ -160,6 +160,7 @@ Partial Public Class frmLetterSetting
 
 
         Catch ex As Exception
+            WaitForm.Instance.visible = False
             moAppcontainer.moAppContainer.showerror(ex, Me)
         End Try
 
@@ -168,7 +169,7 @@ Partial Public Class frmLetterSetting
     ''' Sets the tick state of each settings row from the firm's client text file, one line per row.
     ''' </summary>
     Private Sub populateText()
-        Dim loSR As System.IO.StreamReader
+        Dim loSR As System.IO.StreamReader = Nothing
         Dim filenamestr As String
         Dim moString As String
         Dim Moint As Integer
@@ -255,6 +256,7 @@ Partial Public Class frmLetterSetting
             End If
 
         Catch ex As Exception
+            If loSR IsNot Nothing Then loSR.Close()
             moAppcontainer.moAppContainer.showerror(ex, Me)
             Exit Sub
         End Try
