@@ -100,10 +100,10 @@ Partial Public Class frmLetterSetting
                     lcData = ""
                     ' Each compliance row is saved as four trimmed, comma-separated fields in this
                     ' order: Name, EmailID, ContactNo., Segments.
-                    lcData &= grvwCompliance.GetRowCellValue(lnCount, "Name").ToString().Trim & ","
-                    lcData &= grvwCompliance.GetRowCellValue(lnCount, "EmailID").ToString().Trim & ","
-                    lcData &= grvwCompliance.GetRowCellValue(lnCount, "ContactNo.").ToString().Trim & ","
-                    lcData &= grvwCompliance.GetRowCellValue(lnCount, "Segments").ToString().Trim
+                    lcData &= Convert.ToString(grvwCompliance.GetRowCellValue(lnCount, "Name")).Trim & ","
+                    lcData &= Convert.ToString(grvwCompliance.GetRowCellValue(lnCount, "EmailID")).Trim & ","
+                    lcData &= Convert.ToString(grvwCompliance.GetRowCellValue(lnCount, "ContactNo.")).Trim & ","
+                    lcData &= Convert.ToString(grvwCompliance.GetRowCellValue(lnCount, "Segments")).Trim
                     Print(1, lcData & vbNewLine)
                 Next
                 Print(1, ",,,,")
@@ -164,6 +164,7 @@ Partial Public Class frmLetterSetting
             loadLinkSetting()
             loadHeaderSetting()
         Catch ex As Exception
+            FileClose(1)
             CatchOperations(ex, Me)
         End Try
     End Sub
@@ -198,7 +199,7 @@ Partial Public Class frmLetterSetting
             If dt_Mastdata IsNot Nothing Then
                 If dt_Mastdata.Rows.Count > 0 Then
                     For lcCount As Integer = 0 To dt_Mastdata.Rows.Count - 1
-                        repoccboExchEdit.Items.Add(IIf(IsDBNull(dt_Mastdata.Rows(lcCount)("EXCHANGE").trim), "", dt_Mastdata.Rows(lcCount)("EXCHANGE").trim))
+                        repoccboExchEdit.Items.Add(If(IsDBNull(dt_Mastdata.Rows(lcCount)("EXCHANGE")), "", dt_Mastdata.Rows(lcCount)("EXCHANGE").ToString.Trim))
                     Next
                 End If
             End If
@@ -233,7 +234,7 @@ Partial Public Class frmLetterSetting
             If dt_Mastdata IsNot Nothing Then
                 If dt_Mastdata.Rows.Count > 0 Then
                     For lcCount As Integer = 0 To dt_Mastdata.Rows.Count - 1
-                        repoccboBookType.Items.Add(IIf(IsDBNull(dt_Mastdata.Rows(lcCount)("BOOKTYPE").trim), "", dt_Mastdata.Rows(lcCount)("BOOKTYPE").trim))
+                        repoccboBookType.Items.Add(If(IsDBNull(dt_Mastdata.Rows(lcCount)("BOOKTYPE")), "", dt_Mastdata.Rows(lcCount)("BOOKTYPE").ToString.Trim))
                     Next
                 End If
             End If
@@ -264,10 +265,18 @@ Partial Public Class frmLetterSetting
         If leoption.EditValue = "Modify" Then
             lcSql &= "update tblclrequestdesc  set cmodifymatter = '" & lcData & "'  where nrequestno = '" & leRequestdesc.EditValue & "'"
             lnAffect = LD_Execute(lcSql)
+            If lnAffect <= 0 Then
+                ZensatroShowMessage("No record was updated", "ZENSATRO - Modify Matter", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information, Nothing)
+                Exit Sub
+            End If
             ZensatroShowMessage("Updated Sucessfully", "ZENSATRO - Modify Matter", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information, Nothing)
         Else
             lcSql &= "update tblclrequestdesc  set crejectmatter = '" & lcData & "'  where nrequestno = '" & leRequestdesc.EditValue & "'"
             lnAffect = LD_Execute(lcSql)
+            If lnAffect <= 0 Then
+                ZensatroShowMessage("No record was updated", "ZENSATRO - Reject Matter", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information, Nothing)
+                Exit Sub
+            End If
             ZensatroShowMessage("Updated Sucessfully", "ZENSATRO - Reject Matter", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information, Nothing)
         End If
        
@@ -285,10 +294,18 @@ Partial Public Class frmLetterSetting
             If leoption.EditValue = "Modify" Then
                 lcSql = "select cmodifymatter from tblclrequestdesc where nrequestno = '" & leRequestdesc.EditValue & "' "
                 dt = LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcError)
+                If lcError <> "" OrElse dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                    ZensatroShowMessage(If(lcError <> "", lcError, "No matter found for the selected request"), "ZENSATRO - PCR Letter setting", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information, Nothing)
+                    Exit Sub
+                End If
                 rchtxtpcrbody.HtmlText = dt.Rows(0).Item("cmodifymatter").ToString
             Else
                 lcSql = "select crejectmatter from tblclrequestdesc where nrequestno = '" & leRequestdesc.EditValue & "' "
                 dt = LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcError)
+                If lcError <> "" OrElse dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                    ZensatroShowMessage(If(lcError <> "", lcError, "No matter found for the selected request"), "ZENSATRO - PCR Letter setting", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information, Nothing)
+                    Exit Sub
+                End If
                 rchtxtpcrbody.HtmlText = dt.Rows(0).Item("crejectmatter").ToString
             End If
             
@@ -326,7 +343,7 @@ Partial Public Class frmLetterSetting
             .Properties.ValueMember = "NREQUESTNO"
             .Properties.DisplayMember = "CREQUESTDESC"
         End With
-        leRequestdesc.EditValue = leRequestdesc.Properties.DataSource.rows(0).Item("CREQUESTDESC").ToString
+        leRequestdesc.EditValue = leRequestdesc.Properties.DataSource.rows(0).Item("NREQUESTNO")
 
     End Function
 End Class
