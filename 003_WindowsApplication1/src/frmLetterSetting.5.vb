@@ -39,7 +39,7 @@ Partial Public Class frmLetterSetting
                 Dim dr As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Configuration File do not exist " & strFileName & ".", "Error in " + Me.Text)
                 Exit Sub
             End If
-            Dim objStreamReader As New StreamReader(strFileName, System.Text.Encoding.GetEncoding(1252)) 'read ANSI format files
+            Using objStreamReader As New StreamReader(strFileName, System.Text.Encoding.GetEncoding(1252)) 'read ANSI format files
             Do
                 strLine = objStreamReader.ReadLine
                 If strLine Is Nothing Then
@@ -69,6 +69,7 @@ Partial Public Class frmLetterSetting
                 End If
             Loop Until strLine Is Nothing
             objStreamReader.Close()
+            End Using
 
         Catch ex As Exception
             ErrorLog(ex, Me)
@@ -92,7 +93,7 @@ Partial Public Class frmLetterSetting
                 DevExpress.XtraEditors.XtraMessageBox.Show("Configuration File do not exist " & strFileName & ".", "Error in " + Me.Text)
                 Exit Sub
             End If
-            Dim objStreamReader As New StreamReader(strFileName, System.Text.Encoding.GetEncoding(1252)) 'read ANSI format files
+            Using objStreamReader As New StreamReader(strFileName, System.Text.Encoding.GetEncoding(1252)) 'read ANSI format files
 
             Do
                 strLine = objStreamReader.ReadLine
@@ -130,6 +131,7 @@ Partial Public Class frmLetterSetting
                 End If
             Loop Until strLine Is Nothing
             objStreamReader.Close()
+            End Using
         Catch ex As Exception
             ErrorLog(ex, Me)
         End Try
@@ -153,7 +155,7 @@ Partial Public Class frmLetterSetting
                 Dim dr As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Configuration File do not exist " & strFileName & ".", "Error in " + Me.Text)
                 Exit Sub
             End If
-            Dim objStreamReader As New StreamReader(strFileName, System.Text.Encoding.GetEncoding(1252)) 'read ANSI format files
+            Using objStreamReader As New StreamReader(strFileName, System.Text.Encoding.GetEncoding(1252)) 'read ANSI format files
             Do
                 strLine = objStreamReader.ReadLine
                 If strLine Is Nothing Then
@@ -185,6 +187,7 @@ Partial Public Class frmLetterSetting
                 End If
             Loop Until strLine Is Nothing
             objStreamReader.Close()
+            End Using
 
         Catch ex As Exception
             ErrorLog(ex, Me)
