@@ -228,6 +228,7 @@ Partial Public Class frmLetterSetting
                 End If
             End If
         Catch ex As Exception
+            FileClose(1)
             gValue.killError(ex, Me)
         End Try
     End Sub
