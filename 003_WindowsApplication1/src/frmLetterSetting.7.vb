@@ -89,7 +89,7 @@ Partial Public Class frmLetterSetting
 
             ' Option lines are matched to grid rows by position: the nth line sets row n, so the
             ' file order must follow the grid row order.
-            Dim objReader As New System.IO.StreamReader(strFilePath, System.Text.Encoding.GetEncoding(1252))
+            Using objReader As New System.IO.StreamReader(strFilePath, System.Text.Encoding.GetEncoding(1252))
             Cnt = 0
             Do
                 sLine = objReader.ReadLine()
@@ -112,7 +112,7 @@ Partial Public Class frmLetterSetting
                     End If
                 End If
             Loop While sLine IsNot Nothing
-            objReader.Close()
+            End Using
             ' For letter type 16, rows 6 to 19 (14 rows) are always cleared, whatever the file
             ' says.
             If PValue = 16 Then
@@ -141,6 +141,7 @@ Partial Public Class frmLetterSetting
                 Dim objReaderCompliance As New System.IO.StreamReader(strFilePath, System.Text.Encoding.GetEncoding(1252))
                 Dim objReaderDP As System.IO.StreamReader
                 Dim ObjreaderLinks As System.IO.StreamReader
+                Using objReaderCompliance
                 Cnt = 0
                 Do
 
@@ -177,7 +178,7 @@ Partial Public Class frmLetterSetting
                         End If
                     End If
                 Loop While sLine IsNot Nothing
-                objReaderCompliance.Close()
+                End Using
 
                 ' The same missing-file rule applies here as for the compliance file.
                 strFilePath = FilePath & AllmasterPara.ParametersTableReplace(4904941)
@@ -188,6 +189,7 @@ Partial Public Class frmLetterSetting
                 End If
                 'DP
                 objReaderDP = New System.IO.StreamReader(strFilePath, System.Text.Encoding.GetEncoding(1252))
+                Using objReaderDP
                 Cnt = 0
                 Do
 
@@ -220,13 +222,14 @@ Partial Public Class frmLetterSetting
                         End If
                     End If
                 Loop While sLine IsNot Nothing
-                objReaderDP.Close()
+                End Using
 
 
                 strFilePath = FilePath & AllmasterPara.ParametersTableReplace(4904776)
                 ' A missing links file throws from the StreamReader and is reported by
                 ' HandleException before save mode is reached.
                 ObjreaderLinks = New System.IO.StreamReader(strFilePath, System.Text.Encoding.GetEncoding(1252))
+                Using ObjreaderLinks
                 Cnt = 0
                 Do
                     'Links
@@ -259,7 +262,7 @@ Partial Public Class frmLetterSetting
                     End If
 
                 Loop While sLine IsNot Nothing
-                ObjreaderLinks.Close()
+                End Using
                 ' Save mode locks the firm selection, OK and Exit, so default save is the only way
                 ' forward from here.
                 cmddefaultSetting.Visible = False
