@@ -74,7 +74,7 @@ Partial Public Class frmLetterSetting
                 Dim nFileptr As System.IO.FileStream
                 nFileptr = File.Create(FiletoWrite)
                 nFileptr.Dispose()
-            Else
+            End If
                 ' Deleting first makes the Append open start from an empty file, so the grid rows
                 ' replace the old content.
                 Kill(FiletoWrite)
@@ -91,7 +91,6 @@ Partial Public Class frmLetterSetting
                 ' file after the last row.
                 Print(1, GetMsg(3))
                 FileClose(1)
-            End If
 
             ' Flags 19 and 21 hand over to UpdateDPcorrespondanceGrids and leave here. The officer
             ' and link files are not written, the buttons stay as they are, and nothing is
@@ -158,7 +157,7 @@ Partial Public Class frmLetterSetting
                 Dim nFileptr As System.IO.FileStream
                 nFileptr = File.Create(FiletoWrite)
                 nFileptr.Dispose()
-            Else
+            End If
                 Kill(FiletoWrite)
                 FileOpen(1, FiletoWrite, OpenMode.Append)
                 For nLoopFlag As Integer = 0 To grvwLinks.RowCount - 1
@@ -172,7 +171,6 @@ Partial Public Class frmLetterSetting
                 Next
                 Print(1, GetMsg(3))
                 FileClose(1)
-            End If
 
             ' Puts the form back in normal mode. The defaults button shows again, the save button
             ' hides, and the firm lookup, Ok and Exit are usable.
@@ -192,6 +190,7 @@ Partial Public Class frmLetterSetting
             FillLinks()
 
         Catch ex As Exception
+            FileClose(1)
             HandleException(ex, Me)
         End Try
     End Sub
