@@ -59,7 +59,7 @@ Partial Public Class frmLetterSetting
             .Properties.ValueMember = "ID"
             .Properties.DisplayMember = "CATEGORY"
         End With
-        leRequestdesc.EditValue = leRequestdesc.Properties.DataSource.Rows(0).Item("CATEGORY").ToString
+        leRequestdesc.EditValue = leRequestdesc.Properties.DataSource.Rows(0).Item("ID")
 
 
     End Function
