@@ -98,7 +98,7 @@ Public Class frmLocationMismatchReport
             ' An errflag shorter than two characters makes Substring throw, which ends in the
             ' Catch.
             If errflag.Substring(0, 2) <> "" Then
-                Dim dresult As DialogResult = XtraMessageBox.Show(Me, errflag.Substring(3), "" & Me.Text, MessageBoxButtons.OK)
+                Dim dresult As DialogResult = XtraMessageBox.Show(Me, errflag.Substring(2), "" & Me.Text, MessageBoxButtons.OK)
                 Exit Sub
             End If
             ' All three grids are bound to the same view of one result set, replacing the
@@ -528,6 +528,7 @@ Public Class frmLocationMismatchReport
     Private Sub sCreateLocationFiles()
         Dim strCacheFilePath As String
         Dim intRow As Integer
+        Dim swFile As System.IO.StreamWriter = Nothing
         Try
             strCacheFilePath = ""
             fname = Format(Now, "") & ""
@@ -538,7 +539,7 @@ Public Class frmLocationMismatchReport
             End If
             ' swFile is reused for all three files, so each must be closed before the next one is
             ' opened.
-            Dim swFile As New System.IO.StreamWriter(strCacheFilePath, False, System.Text.Encoding.Default)
+            swFile = New System.IO.StreamWriter(strCacheFilePath, False, System.Text.Encoding.Default)
             Dim strNeoFilePath, strOdinFilePath As String
             With grvwonline
                 For intRow = 0 To .RowCount - 1
@@ -565,7 +566,7 @@ Public Class frmLocationMismatchReport
                         Exit For
                     End If
                     msLine = ""
-                    msLine &= .GetRowCellValue(intRow, "") + ""
+                    msLine &= .GetRowCellValue(intRow, "").ToString() & ""
                     swFile.WriteLine(msLine)
                 Next
             End With
@@ -591,7 +592,9 @@ Public Class frmLocationMismatchReport
             swFile.WriteLine("")
             swFile.Close()
         Catch ex As Exception
-            Dim dresult As DialogResult = XtraMessageBox.Show(ex.Message, "CCM", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
+        Finally
+            If swFile IsNot Nothing Then swFile.Close()
         End Try
     End Sub
 #End Region
@@ -688,7 +691,7 @@ Public Class frmLocationMismatchReport
                 alParams.Add("" & strType)
                 alParams.Add("" & moShortCutMenu.LayoutName)
                 alParams.Add("" & grvwonline.Columns(strFieldName).Width)
-                alParams.Add("" & dtExpr.Rows(0)(""))
+                alParams.Add("" & If(dtExpr.Rows.Count > 0, dtExpr.Rows(0)(""), ""))
                 strResult = fnExecuteProcedure("", alParams, gstrUserId, gstrPassword, gstrDatabase(0), 1)
                 If strResult.Substring(0, 2) <> "" Then
                     XtraMessageBox.Show(strResult.Substring(2), "" & Me.Text, MessageBoxButtons.OK)
