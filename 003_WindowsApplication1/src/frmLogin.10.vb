@@ -52,8 +52,9 @@ Partial Public Class frmLogin
 
 
 
-                    Dim wcDownloader As New WebClient
+                    Using wcDownloader As New WebClient
                     wcDownloader.DownloadFile(ServerInfo.ServerURI.ToUpper.Replace(My.Resources.paramfile.dev, "") & My.Resources.paramfile.runupdate & filename, Application.StartupPath & My.Resources.paramfile.runupdate & filename)
+                    End Using
 
 
 
@@ -87,9 +88,9 @@ Partial Public Class frmLogin
 
             Dim RelativeName As String = String.Format("{0}\{1}", Domain, UserName)
 
-            Dim Entry As DirectoryEntry = New DirectoryEntry(Path, RelativeName, Password)
+            Using Entry As DirectoryEntry = New DirectoryEntry(Path, RelativeName, Password)
 
-            Dim Searcher As DirectorySearcher = New DirectorySearcher(Entry)
+            Using Searcher As DirectorySearcher = New DirectorySearcher(Entry)
             Searcher.Filter = String.Format("(SAMAccountName={0})", EscapeLdapFilterValue(UserName)) 'root -> dalam bentuk kolom ldap
             Searcher.PropertiesToLoad.Add("displayname")
 
@@ -113,6 +114,9 @@ Partial Public Class frmLogin
                 End If
 
                 Dim dt As DataTable = CommonConn.GET_FREEDATATABLE(MySQL, CommonConn.EncryptMode)
+                If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                    Return False
+                End If
             Else
                 Dim fullname As String = ""
 
@@ -134,6 +138,8 @@ Partial Public Class frmLogin
                 End If
             End If
             Return True
+            End Using
+            End Using
         Catch ex As Exception
             CommonConn.showerrcatch(ex, Me)
         End Try
@@ -181,7 +187,7 @@ Partial Public Class frmLogin
         pPwrd = CryptingEngine.Decrypt(pPwrd, pName)
 
 
-        Dim pConnstr As String = "Data Source=" & pUsername & ";User ID=" & pPwrd & ";Password= " & CommonConn.ServerList(0) & ";"
+        Dim pConnstr As String = "Data Source=" & CommonConn.ServerList(0) & ";User ID=" & pUsername & ";Password= " & pPwrd & ";"
 
         Try
 
@@ -209,6 +215,7 @@ Partial Public Class frmLogin
             End Using
         Catch ex As Exception
             pName = ex.Message
+            Return False
 
         End Try
         Return True
@@ -231,7 +238,7 @@ Partial Public Class frmLogin
             End If
             pIssInqDtlDT = CommonConn.GET_FREEDATATABLE(pSqlStr, CommonConn.EncryptMode)
 
-            If pIssInqDtlDT.Rows(0).Item("RoleType") = My.Resources.paramfile.servername_dev Then
+            If pIssInqDtlDT.Rows.Count > 0 AndAlso pIssInqDtlDT.Rows(0).Item("RoleType") = My.Resources.paramfile.servername_dev Then
 
                 Dim pSqlStrL As String = "EXEC ZENSATRO.dbo.SPR_GET_INDSTPMSSND_LOG" + vbCrLf
                 Dim pIssInqDtlLogDT As New DataTable
@@ -300,6 +307,7 @@ Partial Public Class frmLogin
                             Dim pEmailBody As String = "Terlampir error hasil pengecekan" & vbCrLf & "Harap diperbaiki dan melakukan proses import kembali." & vbCrLf & pEmailFromAddr
                             Dim MailMsg As New MailMessage
                             Dim AttachData As Attachment = Nothing
+                            Try
                             SmtpServer.Credentials = New Net.NetworkCredential(pSmtpUserId, pPtmpUserPwd)
                             SmtpServer.Port = pHsPort
                             SmtpServer.Host = pHsMailSmtp
@@ -324,9 +332,13 @@ Partial Public Class frmLogin
                             End If
 
                             SmtpServer.Send(MailMsg)
+                            Finally
                             If Not AttachData Is Nothing Then
                                 AttachData.Dispose()
                             End If
+                            MailMsg.Dispose()
+                            SmtpServer.Dispose()
+                            End Try
                             Dim pSqlStrH As String = ""
 
 
@@ -345,7 +357,7 @@ Partial Public Class frmLogin
                                 Dim dr = XtraMessageBox.Show(My.Resources.globalparamdefault.messagedataupdnotok, My.Resources.globalparamdefault.Message + Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Else
                                 UpdateIsEmailed()
-                                File.Delete(AppDomain.CurrentDomain.BaseDirectory & My.Resources.paramfile.endurl & pIssMailTitleLog)
+                                File.Delete(pIssMailTitleLog)
                             End If
                         End If
                     End If
