@@ -30,7 +30,7 @@ Partial Public Class frmLogin
                 ' The resource name must match the embedded resource exactly; if none is found the
                 ' stream is Nothing and the next line throws into the Catch.
                 mystream = declaredAssembly.GetManifestResourceStream("ZENSATRO.AutoUpdate.zip")
-                Dim mybytearray(Convert.ToInt32(mystream.Length)) As Byte
+                Dim mybytearray(Convert.ToInt32(mystream.Length) - 1) As Byte
                 Dim byteread As Integer = mystream.Read(mybytearray, 0, Convert.ToInt32(mystream.Length))
                 mystream.Close()
                 ' FileMode.Create overwrites any zip left from an earlier run.
