@@ -27,7 +27,7 @@ Partial Public Class frmLogin
         Timer1.Enabled = True
         Try
             'Jika Autentifikasi menggunakan DB
-            If CBool(_authProvider) Then
+            If IsNumeric(_authProvider) Then
                 If Val(_authProvider) = 0 Then
                     UserID = UCase(ctxtUser.Text)
                     Password = cTxtPassword.Text
@@ -90,7 +90,7 @@ Partial Public Class frmLogin
                             sErrMsg = _data.Item1.Tables(cTBLPEGAWAI).Rows(0).Item("StatusPegawai").ToString
                         End If
                     End If
-                    CStatusPegawai = IIf(sErrMsg.Equals(cStatusPensiun), cUserAktif, cUserNonAktif)
+                    CStatusPegawai = IIf(sErrMsg.Equals(cStatusPensiun), cUserNonAktif, cUserAktif)
                     'Jika terdapat data pada table WAKTU
                     If _data.Item1.Tables(cTBLWAKTU) IsNot Nothing Then
                         ' A WAKTU table that is present but empty refuses with the redirect hint.
@@ -115,6 +115,7 @@ Partial Public Class frmLogin
                     End If
 
 
+                    sErrMsg = String.Empty
                     'Jika terdapat data pada table SIGNPASSWORC
                     If _data.Item1.Tables(CTBLSIGNPASSWORC) IsNot Nothing Then
                         If _data.Item1.Tables(CTBLSIGNPASSWORC).Rows.Count > 0 Then
@@ -127,8 +128,8 @@ Partial Public Class frmLogin
                         End If
                     End If
 
-                    ' When the signature table is missing or empty, this stores whatever sErrMsg
-                    ' held from the earlier tables.
+                    ' When the signature table is missing or empty, this stores an empty
+                    ' string.
                     CTandaTanganSignPWRC = sErrMsg
 
                     Dim oDTPRofile As DataTable = CryptingEngine.GetProfileDetails()
@@ -157,7 +158,7 @@ Partial Public Class frmLogin
                                     ' encryption is on.
                                     Dim XUserId As String = String.Concat("{", ctxtUser.Text.Trim, "}")
 
-                                    If ENCR_DECR_SPEC_QRY = cHurufY Then
+                                    If ENCR_DECR_SPEC_QRY = 1 Then
 
                                         RndTMP = Rnd()
                                         XUserId = XUserId & "{" & RndTMP
@@ -239,7 +240,7 @@ Partial Public Class frmLogin
 
                 End If
             Else
-                ' This branch is reached when CBool gives False.
+                ' This branch is reached when the provider is not a number.
                 result = cWarningAuth(CStr(cTerjadiKesalahan & GetTeksPesan(cKodePesanSistem) & ""),
                                       $"{cSystemInfo}", MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
                 Return False
@@ -280,10 +281,10 @@ Partial Public Class frmLogin
         'Ada opsi ganti password
         Dim result As Boolean
         If Not String.IsNullOrEmpty(IP_Ext_Address) Then
-            ' Matching is exact per entry and is not affected by Option Compare Text. With "a, b",
-            ' the second entry is " b", so "b" does not match. OpsiGGProfileAJ must be set before
+            ' Matching is exact per trimmed entry and is not affected by Option Compare Text.
+            ' Spaces around each entry are ignored. OpsiGGProfileAJ must be set before
             ' this runs.
-            result = OpsiGGProfileAJ.Split(","c).Contains(IP_Ext_Address)
+            result = OpsiGGProfileAJ.Split(","c).Select(Function(s) s.Trim()).Contains(IP_Ext_Address)
             SetSignSecond(result)
         Else
             SetSignSecond(False)
