@@ -30,6 +30,9 @@ Partial Public Class frmLogin
         If u.gConnectionOpen.State = ConnectionState.Open Then
             u.gConnectionOpen.Close()
         End If
+        If Not loginSuccess Then
+            Return
+        End If
         LogonInfo = "Select LOGONUSER from USERS where USRC_LOGI = '" & Replace(ctxtUser.Text, "'", "''") & "' AND USRC_PSWD ='" & Replace(cTxtPassword.Text.Trim, "'", "''") & "'"
         m_Psw = CStr(Rnd())
         LogonInfo &= "" & m_Psw
