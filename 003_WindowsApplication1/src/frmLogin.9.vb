@@ -56,7 +56,6 @@ Partial Public Class frmLogin
             'initialized selected login type
             LoginTyep = CtrlUCLoginType.LoginType
             loauth.gLoginType = LoginTyep
-            iSecType = ""
 
             Logger.WriteLog(LogCategory.Event, "frmLogin:OnConnect: clouduser" & iSecType)
             If Not username Is Nothing Then
@@ -196,7 +195,7 @@ Partial Public Class frmLogin
                     Dim result As System.Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("User account is locked. Please contact the administrator.", Me.Text)
                     Exit Function
                 End If
-                If msStatus.Substring(0, 2) = "ER" Then
+                If Left(msStatus, 2) = "ER" Then
                     Dim result As System.Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(msStatus, Me.Text)
                     Exit Function
                 End If
@@ -317,7 +316,7 @@ Partial Public Class frmLogin
                 Dim eboolexit1 As Boolean = False
                 Dim mstrerror1 As String = ""
 
-                If msInvCDESKTOP.Replace(".", "") < msInternalConfig.Trim Then
+                If Val(msInvCDESKTOP.Replace(".", "")) < Val(msInternalConfig.Trim) Then
                     eboolexit1 = True
                     mstrerror1 = "Server version: " & msInternalConfig & " is higher than client version: " & msInvCDESKTOP.Replace(".", "")
                 Else
@@ -496,6 +495,7 @@ Partial Public Class frmLogin
                     Dim dlgResult As System.Windows.Forms.DialogResult = frmChangePwd.ShowDialog()
                     cTxtPassword.Text = msNewPassword
                     frmChangePwd.mbvalidatepass = False
+                    frmChangePwd.Dispose()
                     Exit Function
                 End If
                 msQuery = "ENCRYPT(SELECT RID_SINGLE_SESSION FROM RID_LBR"
@@ -604,6 +604,7 @@ Partial Public Class frmLogin
             End If
         Catch ex As Exception
             LogException(ex, Me)
+            Return False
         End Try
         Return True
     End Function
