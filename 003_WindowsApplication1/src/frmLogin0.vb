@@ -32,9 +32,9 @@ Public Class frmLogin0
     End Sub
 
     ''' <summary>
-    ''' Loops until login succeeds and the checks pass. A password-change request or a "GN" session
-    ''' result repeats the login with mstrSubSystem as the password. Any other failure shows a
-    ''' message and leaves.
+    ''' Loops until login succeeds and the checks pass. A "GN" session result repeats the login
+    ''' with mstrSubSystem as the password. A password-change request waits for frmLogin and then
+    ''' leaves. Any other failure shows a message and leaves.
     ''' </summary>
     Public Sub btnConnect_Click(sender As Object, e As EventArgs) Handles btnConnect.Click
 
@@ -48,13 +48,14 @@ Public Class frmLogin0
 
                 sx = message
                 If sx <> "SUCCESSFUL_LOGIN" Then
-                    ' frmLogin.Show returns without waiting. The retry then logs in with
-                    ' mstrSubSystem as the password.
+                    ' frmLogin.ShowDialog waits for the password change. The user then logs in
+                    ' again with the new password.
                     If sx = "CHANGE_" & GetMsg("LOGIN") & "_PASSWORD" Then
                         bChangePassword = True
-                        frmLogin.Show()
-                        cTxtPassword.Text = mstrSubSystem
-                        Continue Do
+                        frmLogin.ShowDialog()
+                        cTxtPassword.Text = ""
+                        Me.Cursor = Cursors.Arrow
+                        Exit Sub
                     End If
 
                     LOG_INFO(sx)
@@ -378,7 +379,7 @@ Public Class frmLogin0
                     ID_Password = "<password>"
                     strSqlStatement = "select to_char(SEC_WARNING_END_DTM,'DD/MM/YYYY') as SEC_WARNING_END_DTM," & vbCrLf & "SECURITY_DISCLAMER_CONTENT from SYS0040_SYSTEM_OPTION" & vbCrLf
 
-                    dtExists = LD_DataTable(strSqlStatement, ID_Userid, ID_Userid, str_sysoption(0), ID, Nothing)
+                    dtExists = LD_DataTable(strSqlStatement, ID_Userid, ID_Password, str_sysoption(0), ID, Nothing)
                     If Not dtExists Is Nothing Then
                         If dtExists.Rows.Count > 0 Then
                             ' Blank content falls back to SecurityDisclaimer1. getDBInfo sets the
@@ -655,6 +656,7 @@ Public Class frmLogin0
                     Dim sSQL1 As String = ""
                     sSQL1 = ""
                     sSQL1 = sSQL1 & "SELECT a.id_userid, b.chng_mod_last_dtime LAST_PW_CHNG_DTM FROM SYS0031_USER_ACCOUNT A, SYS0022_CHANGE_DATE b WHERE a.id_userid= b.id_userid (+) AND a.STS_FLG IN ('A','H') "
+                    sSQL1 = sSQL1 & "AND a.id_userid = '" & UCase(Trim(ctxtUser.Text)).Replace("'", "''") & "' "
                     dtResult = LD_DataTable(sSQL1, ID_Userid, ID_Password, str_sysoption(0), errmessage, Nothing)
 
                     Dim QAS_date_time As Date
@@ -674,7 +676,7 @@ Public Class frmLogin0
                                 Dim QAS_Date_time1 As Date = DateAdd(DateInterval.Day, -5, QAS_date_time).Date
 
                                 If Not QAS_Date_time1 > Now.Date Then
-                                    XtraMessageBox.Show("" & GetMsg("LOGIN") & "Password Will expire in " & QAS_date_time.Day - Now.Date.Day & " days." & " please change in SAP ")
+                                    XtraMessageBox.Show("" & GetMsg("LOGIN") & "Password Will expire in " & DateDiff(DateInterval.Day, Now.Date, QAS_date_time.Date) & " days." & " please change in SAP ")
                                 End If
                             End If
                         End If
