@@ -111,12 +111,12 @@ Partial Public Class frmLogin2
                 If Not Directory.Exists(globaclass.DevMode) Then Return False
                 Dim prevDate As String = String.Empty
                 Dim currDate As String = String.Empty
-                ' A bare file name resolves against the current working directory, not the
-                ' application folder that SaveLoginInfo writes to.
-                Dim fct As New FileInfo("login.xml")
+                ' The file is read from the application folder that SaveLoginInfo writes to.
+                Dim fct As New FileInfo(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "login.xml"))
 
-                ' "hh" is the 12-hour clock, so 14:05:09 gives "020509" for the time part.
-                prevDate = fct.LastWriteTime.ToString("yyyyMMddhhmmss")
+                ' "HH" is the 24-hour clock, so 14:05:09 gives "140509" for the time part.
+                prevDate = fct.LastWriteTime.ToString("yyyyMMddHHmmss")
+                currDate = DateTime.Now.ToString("yyyyMMddHHmmss")
 
                 Return If(CLng(currDate) - CLng(prevDate) > 0, True, False)
 
