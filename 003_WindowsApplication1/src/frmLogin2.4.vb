@@ -71,8 +71,8 @@ Partial Public Class frmLogin2
                     mstr_Query = CommonCryptoEngine.EncryptSql(mstr_Query, TripleDES.Scr(38056))
                     Logger.WriteLog(LogCategory.DebugInfo, TripleDES.Scr(38089) & mstr_Query)
                 End If
+                lstrSentence.Add(mstr_Query)
             End If
-            lstrSentence.Add(mstr_Query)
             If GlobalammuSestion.gdr_Module(16) = TripleDES.Scr(4679004) Then
                 mstr_Query = TripleDES.Scr(4679013)
                 If GlobalammuSestion.gstr_EncryptSql = TripleDES.Scr(38015) Then
