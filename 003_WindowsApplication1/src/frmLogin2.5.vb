@@ -63,6 +63,7 @@ Partial Public Class frmLogin2
                     End If
 
                     'Check validasi user aktif atau tidak
+                    tmpStr = String.Empty
                     If Not tupleVal.Item1.Tables(CONS.GET_NIK_IS_ACTIVE) Is Nothing Then
                         If tupleVal.Item1.Tables(CONS.GET_NIK_IS_ACTIVE).Rows.Count > 0 Then
                             tmpStr = tupleVal.Item1.Tables(CONS.GET_NIK_IS_ACTIVE).Rows(0).Item(CONS.IS_ACTIVE).ToString
@@ -220,11 +221,12 @@ Partial Public Class frmLogin2
                 If tmpStr = LOGIN.OTP Then
                     gIsOTPProceed = True
                     WaitForm.Instance(CONS.LOADING, Nothing) = False
-                    frmLoginOTP.Show()
+                    frmLoginOTP.ShowDialog(Me)
                     cTxtPassword.Text = gSavePassword
                 Else
                     WriteErrLog(tmpStr)
-                    dialog = ShowMessageBoxStr(gAPPSessionTimeout, LOGIN.LOGIN_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
+                    WaitForm.Instance(CONS.LOADING, Nothing) = False
+                    dialog = ShowMessageBoxStr(tmpStr, LOGIN.LOGIN_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
                     Me.Cursor = Cursors.Arrow
                     Exit Sub
                 End If
