@@ -38,9 +38,8 @@ Partial Public Class frmLogin2
         Me.Cursor = Cursors.Arrow
         btnConnect.ImageIndex = 1
 
-        ' The string is parsed back with the current culture, so this holds today's date only
-        ' where that culture reads the day first.
-        gdtmClient = CDate(Now.Date.ToString("dd/MM/yyyy"))
+        ' This holds today's date with the time part cleared.
+        gdtmClient = Now.Date
         ' DayOfWeek.ToString gives the English enum name in every culture, so these literals match
         ' on any locale. Tuesday and Friday share a colour.
         If Now.Date.DayOfWeek.ToString = "Monday" Then
