@@ -26,7 +26,7 @@ Partial Public Class FrmMailMergeMaster
             ' "From", so dropping it runs SQL tokens together.
             vSql += "Select p.primaryindicator,am.address_chg_history_key," & Chr(13)
             vSql += "case " & Chr(13)
-            vSql += "when amp.bus_address_key ='" & Chr(13)
+            vSql += "when amp.bus_address_key ='"
             vSql &= "" & gAddressKeys(16) & "' then (select 'Current Company Email Address ('||bus.address_line_1 " & Chr(13)
             vSql += "||' '||bus.address_line_2||' '||bus.address_line_4||') - '||e.formatted_address from constituency.constituent_email e where e.email_key = amp.email_key) " & Chr(13)
             vSql += "when amp.address_key ='2246' then (select 'Bill-To Email Address'||' - '||e.formatted_address from constituency.constituent_email e where e.email_key = amp.email_key) " & Chr(13)
