@@ -184,6 +184,7 @@ Partial Public Class frmMasterLabel
                 loStreamWrite.Close()
                 ' If the transfer fails, the stored procedure is not run.
                 If Ftptransfer(gcLocalOutPutFolder, mcFileName) = False Then
+                    WaitForm.Instance("Loading...", Nothing) = False
                     Exit Sub
                 End If
 
