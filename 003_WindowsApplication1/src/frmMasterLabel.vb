@@ -171,6 +171,7 @@ Public Class frmMasterLabel
                     ' upload leaves the save handler without registering the Save action.
                     Dim transferR As Boolean = CL_FileTransfer_UP(gServerPath, CCLIENTALIAS)
                     If transferR = False Then
+                        WaitForm.Instance.Visible("Please wait...", Nothing) = False
                         Exit Sub
                     End If
                     Dim ocArrayListHis As New ArrayList
