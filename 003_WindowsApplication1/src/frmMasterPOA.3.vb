@@ -105,11 +105,12 @@ Partial Public Class frmMasterPOA
                 x.Tag = x.Tag
             Next
 
-            ' The wait form is hidden only when no step above threw.
-            WaitForm.Instance.Visible = False
-
         Catch ex As Exception
             UserDefinedException(ex, Me)
+
+        Finally
+            ' The wait form is hidden whether or not a step above threw.
+            WaitForm.Instance.Visible = False
 
         End Try
 
