@@ -278,7 +278,7 @@ Partial Public Class frmMasterPOA
 
         Try
 
-            Dim sProcessName As String = "Find POA"
+            Dim sProcessName As String = "Save POA"
             Dim sModuleName As String = ""
 
             ' The access check comes before the ID check, so a refused user sees no ID message.
