@@ -217,14 +217,20 @@ Partial Public Class frmMasterPOA
 
                 If sender.TEXT.TRIM = "" Then
                     XtraMessageBox.Show("Pannumber can not be Blank", "Zensatro - Validation")
+                    e.Cancel = True
                     sender.focus()
                     Exit Sub
                 End If
 
 
-                ' A PAN shorter than ten characters makes Substring throw here or in the checks
-                ' below. The exception goes to CatchOperations and e.Cancel stays False, so focus
-                ' may leave the field.
+                ' A PAN shorter than ten characters is refused here, before Substring is used in
+                ' the checks below, and focus stays in the field.
+                If ctxtPANNumber.Text.Length < 10 Then
+                    XtraMessageBox.Show("Pannumber should be 10 Characters", "ZENSATRO - PAN Validation")
+                    e.Cancel = True
+                    ctxtPANNumber.Focus()
+                    Exit Sub
+                End If
                 lcvalidate = myvalidate.Validate(ctxtPANNumber, ctxtPANNumber.Text.ToString.Substring(0, 5), lcdigit, ctxtPANNumber.Text, False)
 
 
