@@ -137,7 +137,7 @@ Partial Public Class frmMasterPOA
                     .Add("~pnAdd2~" + ctxtAddress2.Text)
                     .Add("~pnAdd3~" + ctxtAddress3.Text)
                     .Add("~pnCity~" + ctxtCity.Text)
-                    .Add("~pnState~" + leStatename.EditValue.ToString.Trim)
+                    .Add("~pnState~" + Convert.ToString(leStatename.EditValue).Trim)
                     .Add("~pnCountry~" + ctxtCountry.Text)
                     .Add("~pnPinNo~" + ctxtPinCode.Text)
                     .Add("~pnTelephone~" + ctxtTeleNumber.Text)
@@ -214,12 +214,14 @@ Partial Public Class frmMasterPOA
                 LD_POAcm_FillDet()
                 If dtFetchData.Rows.Count > 0 Then
                     Call LD_UinqRefFormat(dtFetchData.Rows(0).Item(1).ToString)
-                    Call LD_Display(dtFetchData.Rows(0).Item(0), dtFetchData.Rows(0).Item(0).ToString)
+                    Call LD_Display(dtFetchData.Rows(0).Item(0), dtFetchData.Rows(0).Item(1).ToString)
                 End If
                 DNFillDisplay.Enabled = True
             End If
         Catch ex As Exception
             Call LDFuncLib.ShowError(ex, Me)
+        Finally
+            WaitForm.Instance("Close", Nothing) = False
         End Try
     End Sub
 
