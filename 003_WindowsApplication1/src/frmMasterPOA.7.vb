@@ -124,7 +124,8 @@ Partial Public Class frmMasterPOA
                 Me.grVwAuthSign.OptionsBehavior.Editable = True
             End If
             dsMasterpoa = _objMasterOther.getMasterPOA(mdlGeneral.strOrgID, 13, strSearchValue, strID, mstrModuleNameForExceptionHandling)
-            grConNumofSignatures.DataSource = _dtMasterpoaAuthSign.DefaultView
+            Dim dtNumofSignatures As DataTable = ClsDBUtils.GetDataTableWithExceptionExtd(dsMasterpoa, strGlobalConnStr, strGlobalCCMServiceURL, strGlobalUserId(0), strMsg, mstrModuleNameForExceptionHandling)
+            grConNumofSignatures.DataSource = dtNumofSignatures.DefaultView
             Me.grVWNumofSignatures.OptionsBehavior.Editable = True
 
         Catch ex As Exception
@@ -219,7 +220,7 @@ Partial Public Class frmMasterPOA
         Dim strSQLQuery As String
         ' The file name carries a timestamp to the second, so repeated exports do not share a name
         ' unless made within the same second.
-        strPDFPath = strGlobalPDFPath & "MasterPoa_" + Now.ToString("yyyy-MM-dd hh-mm-ss") + "." & strexportformat
+        strPDFPath = strGlobalPDFPath & "MasterPoa_" + Now.ToString("yyyy-MM-dd HH-mm-ss") + "." & strexportformat
         ' The query is fetched before the Try, so an error here is not passed to ExHandler by this
         ' method.
         strSQLQuery = _objMasterOther.getMasterPOA(mdlGeneral.strOrgID, 14, "", "", mstrModuleNameForExceptionHandling)
