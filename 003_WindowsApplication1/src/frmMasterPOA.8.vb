@@ -39,6 +39,7 @@ Partial Public Class frmMasterPOA
                 ' Empty text is caught here, before any Substring call is reached.
                 If sender.Text.ToString = "" Then
                     DevExpress.XtraEditors.XtraMessageBox.Show(ERR_INV_PAN_REQUIRED, TITLE_PAN_REQUIRED)
+                    e.Cancel = True
                     sender.Focus()
                     Exit Sub
                 End If
@@ -74,6 +75,7 @@ Partial Public Class frmMasterPOA
 
 
         Catch ex As Exception
+            e.Cancel = True
             HandleException(ex, Me)
         End Try
 
@@ -143,6 +145,7 @@ Partial Public Class frmMasterPOA
             If ctxtAddress2.Text.ToString.Trim <> "" Then
                 If ctxtAddress1.Text.ToString.Trim = "" Then
                     XtraMessageBox.Show(ERR_INV_ADDRESS_REQ, TITLE_VALIDATION_FAILED + Me.Text, MessageBoxButtons.OK)
+                    e.Cancel = True
                     ctxtAddress1.Focus()
                     Exit Sub
                 End If
