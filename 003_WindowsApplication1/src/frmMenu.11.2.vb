@@ -577,7 +577,7 @@ Partial Public Class frmMenu
             ' must be set before each Show to choose which import it runs.
             frmImpData.pcImpexpOption = "KRA Response"
             frmImpData.Show()
-            mnuBank.Enabled = False
+            mnuIMPKRA.Enabled = False
         End If
 
 
