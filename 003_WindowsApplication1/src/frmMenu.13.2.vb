@@ -33,33 +33,35 @@ Partial Public Class frmMenu
 
     Private Sub mnuLDHolidayMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuLDHolidayMaster.ItemClick
         MainformDisplay()
-        frmHolidayMaster.MdiParent = Me
-        ' The LD, CDSL and NSDL holiday items all drive this one default instance of
-        ' frmHolidayMaster and differ only in nHolidayindex: 1 here, 2 for CDSL, 3 for NSDL. A
-        ' later click on another holiday item overwrites the index on the same form object. Each
+        Dim objfrmHolidayMaster As New frmHolidayMaster
+        objfrmHolidayMaster.MdiParent = Me
+        ' The LD, CDSL and NSDL holiday items each open their own instance of
+        ' frmHolidayMaster and differ only in nHolidayindex: 1 here, 2 for CDSL, 3 for NSDL. Each
         ' item is disabled separately, so the other two stay clickable.
-        frmHolidayMaster.nHolidayindex = 1
-        frmHolidayMaster.Show()
+        objfrmHolidayMaster.nHolidayindex = 1
+        objfrmHolidayMaster.Show()
         mnuLDHolidayMaster.Enabled = False
     End Sub
 
     Private Sub mnuCDSLHolidayMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLHolidayMaster.ItemClick
         MainformDisplay()
-        frmHolidayMaster.MdiParent = Me
-        ' This is the same shared instance as the LD and NSDL holiday items. Only the index
+        Dim objfrmHolidayMaster As New frmHolidayMaster
+        objfrmHolidayMaster.MdiParent = Me
+        ' This is a separate instance from the LD and NSDL holiday items. Only the index
         ' differs.
-        frmHolidayMaster.nHolidayindex = 2
-        frmHolidayMaster.Show()
+        objfrmHolidayMaster.nHolidayindex = 2
+        objfrmHolidayMaster.Show()
         mnuCDSLHolidayMaster.Enabled = False
     End Sub
 
     Private Sub mnuNSDLHolidayMaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLHolidayMaster.ItemClick
         MainformDisplay()
-        frmHolidayMaster.MdiParent = Me
-        ' This is the same shared instance as the LD and CDSL holiday items. Only the index
+        Dim objfrmHolidayMaster As New frmHolidayMaster
+        objfrmHolidayMaster.MdiParent = Me
+        ' This is a separate instance from the LD and CDSL holiday items. Only the index
         ' differs.
-        frmHolidayMaster.nHolidayindex = 3
-        frmHolidayMaster.Show()
+        objfrmHolidayMaster.nHolidayindex = 3
+        objfrmHolidayMaster.Show()
         mnuNSDLHolidayMaster.Enabled = False
     End Sub
 
@@ -152,21 +154,23 @@ Partial Public Class frmMenu
 
     Private Sub mnucdslpledgeemaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnucdslpledgeemaster.ItemClick
         MainformDisplay()
-        frmPledgePreference.MdiParent = Me
-        ' The CDSL and NSDL pledgee items share the default instance of frmPledgePreference and
+        Dim objfrmPledgePreference As New frmPledgePreference
+        objfrmPledgePreference.MdiParent = Me
+        ' The CDSL and NSDL pledgee items each open their own instance of frmPledgePreference and
         ' pass 2 and 3. No handler in this file sets 1.
-        frmPledgePreference.nPledgeindex = 2
-        frmPledgePreference.Show()
+        objfrmPledgePreference.nPledgeindex = 2
+        objfrmPledgePreference.Show()
         mnucdslpledgeemaster.Enabled = False
     End Sub
 
     Private Sub mnunsdlpledgeemaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnunsdlpledgeemaster.ItemClick
         MainformDisplay()
-        frmPledgePreference.MdiParent = Me
-        ' This shares the form object with the CDSL pledgee item, so whichever index was set last
-        ' is the one the form holds.
-        frmPledgePreference.nPledgeindex = 3
-        frmPledgePreference.Show()
+        Dim objfrmPledgePreference As New frmPledgePreference
+        objfrmPledgePreference.MdiParent = Me
+        ' This opens its own form object, separate from the CDSL pledgee item, so each form
+        ' keeps its own index.
+        objfrmPledgePreference.nPledgeindex = 3
+        objfrmPledgePreference.Show()
         mnunsdlpledgeemaster.Enabled = False
     End Sub
     Private Sub mnuCTCLTermMast_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCTCLTermMast.ItemClick
@@ -448,12 +452,13 @@ Partial Public Class frmMenu
 
     Private Sub mnuCDSLImpPin_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuCDSLImpPin.ItemClick
         MainformDisplay()
-        frmImpData.MdiParent = Me
-        ' The CDSL PIN import and the LD closure import both use the default instance of
+        Dim objfrmImpData As New frmImpData
+        objfrmImpData.MdiParent = Me
+        ' The CDSL PIN import and the LD closure import each open their own instance of
         ' frmImpData. pcImpexpOption is the only thing that tells them apart. It is passed as
         ' literal text, so changing either string changes what reaches the form.
-        frmImpData.pcImpexpOption = "CDSL PIN Master (CD12)"
-        frmImpData.Show()
+        objfrmImpData.pcImpexpOption = "CDSL PIN Master (CD12)"
+        objfrmImpData.Show()
         mnuCDSLImpPin.Enabled = False
 
     End Sub
@@ -466,11 +471,12 @@ Partial Public Class frmMenu
     End Sub
     Private Sub mnuImpLDclosure_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuImpLDclosure.ItemClick
         MainformDisplay()
-        frmImpData.MdiParent = Me
-        ' This is the same frmImpData instance as the CDSL PIN import. Clicking this item while
-        ' that screen is open replaces its option.
-        frmImpData.pcImpexpOption = "LD Closure Date"
-        frmImpData.Show()
+        Dim objfrmImpData As New frmImpData
+        objfrmImpData.MdiParent = Me
+        ' This is a separate frmImpData instance from the CDSL PIN import, so that screen keeps
+        ' its own option.
+        objfrmImpData.pcImpexpOption = "LD Closure Date"
+        objfrmImpData.Show()
         mnuImpLDclosure.Enabled = False
     End Sub
 End Class
