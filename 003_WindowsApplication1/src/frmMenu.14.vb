@@ -70,7 +70,8 @@ Partial Public Class frmMenu
                     End If
                     Return GetUserRight
                 Else
-
+                    XtraMessageBox.Show(lsErrMsg, "C", MessageBoxButtons.OK)
+                    GetUserRight = False
                 End If
             End If
         End If
@@ -205,7 +206,7 @@ Handles mnuIMPKRA.ItemClick
             frmImpExp.MdiParent = Me
             frmImpExp.pcImpexpOption = "KRA"
             frmImpExp.Show()
-            mnuBank.Enabled = False
+            mnuIMPKRA.Enabled = False
         End If
     End Sub
     Private Sub mnurptkra_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
