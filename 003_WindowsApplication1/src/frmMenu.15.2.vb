@@ -91,17 +91,20 @@ Partial Public Class frmMenu
 
             ' This must run after the reset above; in the other order the reset would clear the
             ' flags just set.
-            lcCommand1 = " Update tblMenu Set Ccansetquicklaunch = 'Y' Where cOperator  = '" & Replace(gcUserId, "'", "''") & "'"
-            lcCommand1 = lcCommand1 & " and Ccontrolname in  (" & lcCommand & ")"
-            _recordcount = LD_Execute(lcCommand1)
+            If lcCommand.Length > 0 Then
+                lcCommand1 = " Update tblMenu Set Ccansetquicklaunch = 'Y' Where cOperator  = '" & Replace(gcUserId, "'", "''") & "'"
+                lcCommand1 = lcCommand1 & " and Ccontrolname in  (" & lcCommand & ")"
+                _recordcount = LD_Execute(lcCommand1)
+            End If
             ' The layout goes to a local file only so CCM_SaveLayOut can read it back as bytes.
             ' The delete below runs only if every step before it succeeded.
             TileControl1.SaveLayoutToXml(gcLocalOutPutFolder & "\" & "TilesLayout.xml")
             ' Report code 0 with the name "Layout" identifies this operator's tile layout row in
             ' tblccmlayout.
-            CCM_SaveLayOut(0, "TilesLayout.xml", "Layout", "N")
-            DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Record Saved Successfully", "ZENSATRO", MessageBoxButtons.OK)
-            File.Delete(gcLocalOutPutFolder & "\" & "TilesLayout.xml")
+            If CCM_SaveLayOut(0, "TilesLayout.xml", "Layout", "N") Then
+                DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Record Saved Successfully", "ZENSATRO", MessageBoxButtons.OK)
+                File.Delete(gcLocalOutPutFolder & "\" & "TilesLayout.xml")
+            End If
 
         Catch ex As Exception
             CatchOperations(ex, Me)
@@ -114,6 +117,7 @@ Partial Public Class frmMenu
     ''' was affected.
     ''' </summary>
     Private Function CCM_SaveLayOut(ByVal lnreportid As Integer, ByVal lcXmlFileName As String, ByVal lclayoutname As String, ByVal lcdefault As String)
+        Dim DBConnection As OracleConnection = Nothing
         Try
             Dim lccommand As String = ""
             Dim lcerror As String = ""
@@ -126,7 +130,7 @@ Partial Public Class frmMenu
             Dim data(fs.Length - 1) As Byte
             fs.Read(data, 0, fs.Length)
             fs.Close()
-            Dim DBConnection As OracleConnection = New OracleConnection
+            DBConnection = New OracleConnection
             ' Pooling=FALSE opens a new physical session on every call instead of reusing a pooled
             ' one.
             Dim OraConnStr As String = "User Id=" & gcUserId & ";Password=" & gcUserPass & ";Data Source=" & gcDataString(0) & ";Pooling=FALSE;"
@@ -174,6 +178,8 @@ Partial Public Class frmMenu
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            If DBConnection IsNot Nothing Then DBConnection.Dispose()
         End Try
 
     End Function
@@ -214,7 +220,7 @@ Partial Public Class frmMenu
             lcTileItem.AppearanceItem.Normal.GradientMode = Drawing2D.LinearGradientMode.Vertical
             lcTileItem.TextAlignment = TileItemContentAlignment.BottomLeft
             ' The image key is the tag plus ".png". A tag with no matching image gets default.png.
-            If ImageCollection3.Images.Keys.IndexOf(p_Node.GetValue(4) & ".png") > 0 Then
+            If ImageCollection3.Images.Keys.IndexOf(p_Node.GetValue(4) & ".png") >= 0 Then
                 lcTileItem.Image = ImageCollection3.Images(p_Node.GetValue(4) & ".png")
             Else
                 lcTileItem.Image = ImageCollection3.Images("default.png")
@@ -263,6 +269,7 @@ Partial Public Class frmMenu
 
             ' A new strip is built on each right-click. Its Tag carries the clicked tile's Tag so
             ' ItemClicked can find that tile again.
+            If moContextMenuStrip IsNot Nothing Then moContextMenuStrip.Dispose()
             moContextMenuStrip = New ContextMenuStrip
             moContextMenuStrip.Items.Add("Default")
             moContextMenuStrip.Items.Add("Large")
@@ -414,7 +421,7 @@ Partial Public Class frmMenu
         frmImpData.MdiParent = Me
         frmImpData.pcImpexpOption = "NsdlCharges"
         frmImpData.Show()
-        MnuCDSLChargesVar.Enabled = False
+        mnuImpNSDlChg.Enabled = False
     End Sub
 
     Private Sub mnuBulkDealerCodeImport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuBulkDealerCodeImport.ItemClick
