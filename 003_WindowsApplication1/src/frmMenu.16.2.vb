@@ -57,12 +57,13 @@ Partial Public Class frmMenu
 
     Private Sub mnuModifyUploadDocuments_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuModifyUploadDocuments.ItemClick
         ' This item sets the "Modification Document" option and its own caption on the same shared
-        ' upload form instance.
+        ' upload form instance, so both upload items are disabled while it is open.
         frmUploadDocuments.MdiParent = Me
         frmUploadDocuments.pcImpexpOption = "Modification Document"
         frmUploadDocuments.Text = "Modify Upload & View Documents"
         frmUploadDocuments.Show()
         mnuUploadDocuments.Enabled = False
+        mnuModifyUploadDocuments.Enabled = False
     End Sub
 
     Private Sub mnuISICmaster_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuISICmaster.ItemClick
