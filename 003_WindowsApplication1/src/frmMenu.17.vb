@@ -84,14 +84,16 @@ Partial Public Class frmMenu
             End If
             If blnSendMail = True Then
 
-                ' Cleanup runs only after Send and only when sAttPath2 names an existing file.
-                If File.Exists(sAttPath2) = True Then
+                ' Cleanup runs only after Send and only when sAttPath2 names an existing directory.
+                If Directory.Exists(sAttPath2) = True Then
 
                     'Delete all attachment file from directory
-                    File.Delete(sAttPath2)
+                    For Each sDelFile As String In Directory.GetFiles(sAttPath2)
+                        File.Delete(sDelFile)
+                    Next
 
                     'Now DeleteAttachemnt File
-                    File.Delete(AppPath & "\Attachment")
+                    If Directory.Exists(AppPath & "\Attachment") Then Directory.Delete(AppPath & "\Attachment", True)
 
                 End If
             End If
@@ -187,7 +189,6 @@ Partial Public Class frmMenu
             .MdiParent = Me
             .Show()
         End With
-        mnuCDSLGeneralAccount.Enabled = False
         mnuNSDLRemissier.Enabled = False
     End Sub
 
