@@ -22,6 +22,8 @@ Partial Public Class frmMenu
         mnumodificationLet.Enabled = False
         mnuRptRENRIZALet.Enabled = False
         mnuDPcloseletter.Enabled = False
+        mnuSegmentCloseletter.Enabled = False
+        mnunsdlcloseletter.Enabled = False
         frmGenericClosingLetter.Show()
     End Sub
     Private Sub mnuSegmentCloseletter_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuSegmentCloseletter.ItemClick
@@ -34,6 +36,7 @@ Partial Public Class frmMenu
         mnuDPcloseletter.Enabled = False
         ' This item also disables itself, in addition to the items disabled from the DP letter.
         mnuSegmentCloseletter.Enabled = False
+        mnunsdlcloseletter.Enabled = False
         frmGenericClosingLetter.Show()
     End Sub
     Private Sub mnuTradingMemberDetails_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuTradingMemberDetails.ItemClick
@@ -60,7 +63,7 @@ Partial Public Class frmMenu
         mnuRptRENRIZALet.Enabled = False
         mnuDPcloseletter.Enabled = False
         mnuSegmentCloseletter.Enabled = False
-        ' This handler disables the most items, including both earlier closing-letter items and
+        ' This handler disables the same items, including both earlier closing-letter items and
         ' itself.
         mnunsdlcloseletter.Enabled = False
         frmGenericClosingLetter.Show()
