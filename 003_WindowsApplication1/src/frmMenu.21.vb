@@ -27,21 +27,21 @@ Partial Public Class frmMenu
             Dim _crtlevel As Integer
 
             strSQL = ""
-            strSQL = strSQL & "Select Menu_Rights, Menu_Id "
+            strSQL = strSQL & "Select Menu_Rights, Menu_Id, '' As STR_ACCESS "
             strSQL = strSQL & "From mHOSPI.Menu_Rights "
             strSQL = strSQL & ""
             strSQL = strSQL & "Where group_code = " & dbcode.Trim & ""
-            strSQL &= "Where emp_no = '" & gCon.CCMUserInfo(16) & "'"
+            strSQL &= " And emp_no = '" & gCon.CCMUserInfo(16) & "'"
 
-            strSQL = strSQL & " Union All "
+            strSQL = strSQL & " Union "
 
-            strSQL = strSQL & " Select Menu_Rights, Menu_Id "
+            strSQL = strSQL & " Select Menu_Rights, Menu_Id, '' As STR_ACCESS "
             strSQL = strSQL & "From mHOSPI.Menu_Rights "
             strSQL = strSQL & ""
             strSQL &= "Where emp_no = '" & gCon.CCMUserInfo(16) & "'"
             strSQL = strSQL & ""
             strSQL = strSQL & ""
-            strSQL = strSQL & "Where group_code = " & dbcode.Trim & " Order By Menu_Id"
+            strSQL = strSQL & " And group_code = " & dbcode.Trim & " Order By Menu_Id"
 
             ' Only access code 1001 gets the encrypted query. The random suffix is kept on
             ' gCon before it is appended, so gCon holds the value used in this query.
@@ -135,7 +135,7 @@ Partial Public Class frmMenu
                     Debug.Print("")
                 End If
 
-                If tlMenuRights.Nodes(i).GetValue("CHECKED") = "1001" Then
+                If tlMenuRights.Nodes(i).GetValue("CHECKED") = 1 Then
                     tlMenuRights.Nodes(i).CheckState = CheckState.Checked
                     Call LoopNode(tlMenuRights.Nodes(i))
                 Else
@@ -164,7 +164,7 @@ Partial Public Class frmMenu
     Private Sub recCheck(ByVal cNode As DevExpress.XtraTreeList.Nodes.TreeListNode)
         Try
             For ix As Integer = 0 To cNode.Nodes.Count - 1
-                If cNode.Nodes(ix).GetValue("CHECKED") = "1001" Then
+                If cNode.Nodes(ix).GetValue("CHECKED") = 1 Then
                     cNode.Nodes(ix).CheckState = CheckState.Checked
                     Call LoopNode(cNode.Nodes(ix))
                 Else
@@ -193,7 +193,7 @@ Partial Public Class frmMenu
             ' no Tag.
             For Each _barItem As Object In BarMgr1.Items
                 If Not IsNothing(sender.Tag) Then
-                    If sender.Tag.ToString.Trim.ToUpper = _barItem.Tag.Trim.ToUpper Then
+                    If Not IsNothing(_barItem.Tag) AndAlso sender.Tag.ToString.Trim.ToUpper = _barItem.Tag.ToString.Trim.ToUpper Then
                         ' The item is held as Object so that PerformClick is resolved at run
                         ' time.
                         Dim _obj As Object = _barItem
