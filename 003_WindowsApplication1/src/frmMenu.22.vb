@@ -33,8 +33,12 @@ Partial Public Class frmMenu
 
             Dim RNDPath As New GraphicsPath()
             RNDPath.AddString(text, fnt.FontFamily, CInt(fnt.Style), fnt.Size, rec, StringFormat.GenericTypographic)
-            g.DrawPath(New Pen(haloColor, 1.0F), RNDPath)
-            g.FillPath(New SolidBrush(haloColor), RNDPath)
+            Using haloPen As New Pen(haloColor, 1.0F)
+                g.DrawPath(haloPen, RNDPath)
+            End Using
+            Using haloBrush As New SolidBrush(haloColor)
+                g.FillPath(haloBrush, RNDPath)
+            End Using
             g.Dispose()
 
             Dim bmp As New Bitmap(rec.Width, rec.Height)
@@ -44,7 +48,10 @@ Partial Public Class frmMenu
             ' Moves the stretched halo one pixel right and down from the sharp text.
             rec.Offset(1, 1)
             g.DrawImage(bmpSmall, rec)
-            g.FillPath(New SolidBrush(foreColor), RNDPath)
+            bmpSmall.Dispose()
+            Using foreBrush As New SolidBrush(foreColor)
+                g.FillPath(foreBrush, RNDPath)
+            End Using
             g.Dispose()
             RNDPath.Dispose()
             Return bmp
@@ -94,17 +101,21 @@ Partial Public Class frmMenu
             ' LoadLayoutFromString reads this exact file from appPath, so the file must be written
             ' first.
             TileControl1.SaveLayoutToXml(appPath & "\LayoutIcon.xml")
-            ' LoadLayoutFromString catches its own errors, so the file below is still deleted when
+            ' LoadLayoutFromString catches its own errors, so the file below is kept when
             ' storing fails.
             Dim oResult As Object = LoadLayoutFromString(0, "LayoutIcon.xml", "frmMenu", "TILE")
-            Dim strresult As DialogResult = XtraMessageBox.Show(Me, "Kho lưu vết.", "Thông báo hệ thống", MessageBoxButtons.OK)
-            File.Delete(appPath & "\LayoutIcon.xml")
+            If TypeOf oResult Is Boolean AndAlso CBool(oResult) Then
+                Dim strresult As DialogResult = XtraMessageBox.Show(Me, "Kho lưu vết.", "Thông báo hệ thống", MessageBoxButtons.OK)
+                File.Delete(appPath & "\LayoutIcon.xml")
+            End If
         Catch ex As Exception
             LogError(ex, Me)
         End Try
     End Sub
     Private Function LoadLayoutFromString(ByVal iType As Integer, ByVal sLayoutName As String, ByVal sFormName As String, ByVal sField As String) As Object
 
+        Dim Conn As OracleConnection = Nothing
+        Dim goOraCmd As OracleCommand = Nothing
         Try
             Dim sSql As String = ""
             Dim sError As String = ""
@@ -116,12 +127,10 @@ Partial Public Class frmMenu
             FS.Close()
 
             Dim sConnection As String
-            Dim Conn As New OracleConnection
             sConnection = "User ID=" & CurrentUser & ";Password=" & pas & ";Data Source=" & TNS_NAME(0) & ";"
             Conn = New OracleConnection(sConnection)
             Conn.Open()
 
-            Dim goOraCmd As OracleCommand
             Dim value As Integer = 0
             Dim param As New OracleParameter
 
@@ -167,6 +176,9 @@ Partial Public Class frmMenu
             Return False
         Catch ex As Exception
             LogError(ex, Me)
+        Finally
+            If goOraCmd IsNot Nothing Then goOraCmd.Dispose()
+            If Conn IsNot Nothing Then Conn.Dispose()
         End Try
     End Function
     Private Shared Function SqlText(ByVal sValue As String) As String
@@ -208,7 +220,7 @@ Partial Public Class frmMenu
             gvTile.AppearanceItem.Normal.ForeColor = color3
             gvTile.AppearanceItem.Normal.GradientMode = LinearGradientMode.Vertical
             gvTile.TextAlignment = TileItemContentAlignment.BottomLeft
-            If Me.ImageCollection3.Images.Keys.IndexOf(dr.GetValue(4) & ".jpg") > 0 Then
+            If Me.ImageCollection3.Images.Keys.IndexOf(dr.GetValue(4) & ".jpg") >= 0 Then
                 gvTile.Image = Me.ImageCollection3.Images.Item(dr.GetValue(4) & ".jpg")
             Else
                 gvTile.Image = Me.ImageCollection3.Images("1126108_ES97_calculator001.jpg")
@@ -245,6 +257,7 @@ Partial Public Class frmMenu
     Private Sub ItemRightClick(ByVal sender As Object, ByVal e As EventArgs)
         Try
             ' A new menu is built on every right-click.
+            If moContextMenuStrip IsNot Nothing Then moContextMenuStrip.Dispose()
             moContextMenuStrip = New ContextMenuStrip
 
             moContextMenuStrip.Items.Add("Sắp xếp")
