@@ -193,7 +193,7 @@ Partial Public Class frmMenu
     frmDebarredClientImport.MdiParent = Me
     frmDebarredClientImport.pcImpexpOption = "CDSL_VAR"
     frmDebarredClientImport.Show()
-    MnuCDSLChargesVar.Enabled = False
+    mnuImpNSDlChg.Enabled = False
   End Sub
 
   Private Sub mnuDalvezoBulkSearch_ItemClick(sender As Object, e As ItemClickEventArgs) Handles mnuDalvezoBulkSearch.ItemClick
