@@ -240,6 +240,7 @@ Partial Public Class frmMenu
         sesstransaction.FrmObj.frmImpExpScanDocuments.Text = "Modify Upload Documents"
         sesstransaction.FrmObj.frmImpExpScanDocuments.Show()
         mnuUploadDocuments.Enabled = False
+        mnuModifyUploadDocuments.Enabled = False
     End Sub
 
     Private Sub mnuISICmaster_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuISICmaster.ItemClick
@@ -248,7 +249,7 @@ Partial Public Class frmMenu
         End If
         sesstransaction.FrmObj.frmISICmaster.MdiParent = Me
         sesstransaction.FrmObj.frmISICmaster.Show()
-        mnuISICmaster.Enabled = True
+        mnuISICmaster.Enabled = False
     End Sub
 
     Private Sub RptClientWiseAudit_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles RptClientWiseAudit.ItemClick
