@@ -88,9 +88,10 @@ Partial Public Class frmMenu
         Dim vOptionName As String = "DP"
         Dim vMenuName As String = ""
         If Not CCMUtil.UserOptionAllow(vOptionName, vMenuName) Then Exit Sub
-        ' frmImpExp is the one default instance that the PAN reconciliation, bulk demat POA, NACH
-        ' response and scheme import items all open. Each item writes its own pcImpexpOption into
-        ' that same object before Show, and each disables only its own menu item.
+        ' frmImpExp is the one default instance that the PAN reconciliation, NACH response and
+        ' scheme import items all open; the bulk demat POA item opens its own instance. Each item
+        ' writes its own pcImpexpOption into that same object before Show, and each disables only
+        ' its own menu item.
         frmImpExp.MdiParent = Me
         frmImpExp.pcImpexpOption = "UTI_PAN_RECO"
         frmImpExp.Show()
@@ -102,16 +103,18 @@ Partial Public Class frmMenu
         Dim vOptionName As String = "DP"
         Dim vMenuName As String = ""
         If Not CCMUtil.UserOptionAllow(vOptionName, vMenuName) Then Exit Sub
-        frmImpExp.MdiParent = Me
-        frmImpExp.pcImpexpOption = "Imp_UTI_CDSL_BULK_DEMAT_POA"
-        frmImpExp.Show()
+        Dim frmImpExpObj As New frmImpExp
+        frmImpExpObj.MdiParent = Me
+        frmImpExpObj.pcImpexpOption = "Imp_UTI_CDSL_BULK_DEMAT_POA"
+        frmImpExpObj.Show()
         mnuImpUTIBulkDematPOA.Enabled = False
 
     End Sub
 
     ''' <summary>
-    ''' frmImpExpUtiCdslModification is shared in the same way by seven items. Each writes its own
-    ''' pcImpExpOption into the single instance before Show and disables only itself.
+    ''' frmImpExpUtiCdslModification is shared in the same way by six items; the NSDL modification
+    ''' item opens its own instance. Each writes its own pcImpExpOption into the single instance
+    ''' before Show and disables only itself.
     ''' </summary>
     Private Sub mnuUTIcdslmodification_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUTIcdslmodification.ItemClick
         If CCMUtil.UserType = "Investor" Then Exit Sub
@@ -134,9 +137,10 @@ Partial Public Class frmMenu
         Dim vMenuName As String = ""
         If Not CCMUtil.UserOptionAllow(vOptionName, vMenuName) Then Exit Sub
         getCscValues()
-        frmImpExpUtiCdslModification.MdiParent = Me
-        frmImpExpUtiCdslModification.pcImpExpOption = "Imp_UTI_NSDL_MODIFICATION"
-        frmImpExpUtiCdslModification.Show()
+        Dim frmModificationObj As New frmImpExpUtiCdslModification
+        frmModificationObj.MdiParent = Me
+        frmModificationObj.pcImpExpOption = "Imp_UTI_NSDL_MODIFICATION"
+        frmModificationObj.Show()
         mnuUTInsdlmodification.Enabled = False
 
     End Sub
