@@ -44,6 +44,7 @@ Partial Public Class frmMenu
             ' The frmIMTImportExport default instance also serves the UTI bank file, KRA status,
             ' UCC mismatch and NSDL signature menus. Only the pcImpexpOption string set here tells
             ' them apart.
+            Call CloseFormForImport()
             frmIMTImportExport.MdiParent = Me
             frmIMTImportExport.pcImpexpOption = "StampDutyDetailsImport"
             frmIMTImportExport.Show()
