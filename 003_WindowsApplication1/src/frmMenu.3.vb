@@ -81,9 +81,11 @@ Partial Public Class frmMenu
             loginForm.ctxtUser.Text = gF_loginid
             loginForm.cTxtPassword.Text = ghl7_3
             If Not loginForm.OnConnect(False, gF_loginid, ghl7_3, gci_currentconnection) Then
+                loginForm.Dispose()
                 Exit Sub
             End If
             If Not loginForm.AfterConnectValidate() Then
+                loginForm.Dispose()
                 Exit Sub
             End If
             loginForm.Dispose()
@@ -102,7 +104,7 @@ Partial Public Class frmMenu
             ' strarrcon(16), so the array needs at least 17 entries.
             If strarrcon.Count = 0 Then
                 Dim msg As DialogResult
-                msg = XtraMessageBox.Show("exit", "Please set connection...")
+                msg = XtraMessageBox.Show("Please set connection...", "exit")
                 End
             End If
 
@@ -224,7 +226,7 @@ Partial Public Class frmMenu
                         localcheckfile = gF_strfullpath + m00004272
                         ' The saved layout bytes go to a file because RestoreLayoutFromXml reads
                         ' from a path. The file is deleted right after restoring.
-                        fs = New System.IO.FileStream(localcheckfile, System.IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+                        fs = New System.IO.FileStream(localcheckfile, System.IO.FileMode.Create, IO.FileAccess.Write)
                         fs.Write(arrcheck, 0, arrcheck.Length)
                         fs.Close()
                         If System.IO.File.Exists(localcheckfile) = True Then
