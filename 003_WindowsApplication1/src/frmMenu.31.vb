@@ -22,7 +22,7 @@ Partial Public Class frmMenu
             ' it runs. The access key above uses the same string, so change both together.
             frmImpExpOption.pcImpexpOption = "CdslDeleteHolderResponce"
             frmImpExpOption.Show()
-            mnuNsdlImpMaster.Enabled = False
+            mnuCdslDeleteHolderResponce.Enabled = False
         End If
 
     End Sub
@@ -80,7 +80,7 @@ Partial Public Class frmMenu
             frmExportOption.MdiParent = Me
             frmExportOption.pcImpExpOption = "NSDLDPModificationDetails"
             frmExportOption.Show()
-            mnuecsexport.Enabled = False
+            mnuDPModificationnsdl.Enabled = False
         End If
     End Sub
 End Class
