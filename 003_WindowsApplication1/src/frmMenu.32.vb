@@ -26,7 +26,7 @@ Partial Public Class frmMenu
     ''' it, not the live hardware state. It can therefore lag behind a key pressed while another
     ''' window had focus.
     ''' </summary>
-    Declare Function GetKeyState Lib "user32" (ByVal nVirtKey As Long) As Integer
+    Declare Function GetKeyState Lib "user32" (ByVal nVirtKey As Integer) As Integer
     ''' <summary>
     ''' This field is Nothing until it is created, so the idle check must not run before then.
     ''' </summary>
