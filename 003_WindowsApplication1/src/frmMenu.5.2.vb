@@ -21,17 +21,19 @@ Partial Public Class frmMenu
     Private Sub frmMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The login form is driven from code with the stored global credentials. If connecting or
-        ' validating fails, the handler returns before any setup below, and the login form is not
-        ' disposed.
+        ' validating fails, the handler disposes the login form and returns before any setup
+        ' below.
         If Not IsNormalLogin Then
             Dim loginForm = New frmLogin()
             loginForm.OnLoginLoad()
             loginForm.ctxtUser.Text = gcUserId
             loginForm.cTxtPassword.Text = gcUserPass
             If Not loginForm.OnConnect(False, gcUserId, gcUserPass, gcFirm) Then
+                loginForm.Dispose()
                 Exit Sub
             End If
             If Not loginForm.AfterConnectValidate() Then
+                loginForm.Dispose()
                 Exit Sub
             End If
             loginForm.Dispose()
@@ -163,7 +165,7 @@ Partial Public Class frmMenu
                         Dim strTemp() As Byte = CType(dtTemp.Rows(0)("CREPORTLAYOUT"), Byte())
                         Dim strPathTemp As String = gcLocalOutPutFolder & "/TilesLayout.xml"
                         Dim MyStream As FileStream
-                        MyStream = New FileStream(strPathTemp, FileMode.OpenOrCreate, FileAccess.Write)
+                        MyStream = New FileStream(strPathTemp, FileMode.Create, FileAccess.Write)
                         MyStream.Write(strTemp, 0, strTemp.Length)
                         MyStream.Close()
                         If File.Exists(strPathTemp) Then
