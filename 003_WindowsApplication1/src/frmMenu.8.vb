@@ -183,7 +183,7 @@ Partial Public Class frmMenu
         If (lblCompanyAddress.Left + lblCompanyAddress.Width) <= 0 Then lblCompanyAddress.Left = Me.Width
         ChkStatusCaps()
         ChkStatusNum()
-        Me.stBarCurTime.Caption = Format(Now, "dd/MM/yyyy hh:mm:ss AMPM")
+        Me.stBarCurTime.Caption = Format(Now, "dd/MM/yyyy hh:mm:ss tt")
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
@@ -191,11 +191,12 @@ Partial Public Class frmMenu
         Dim myProcessName As String = Process.GetCurrentProcess().ProcessName
         ' A new counter is created on every tick. The instance is looked up by process name, not
         ' by process id.
-        Dim pc As New PerformanceCounter("Process", "Working Set - Private", myProcessName)
+        Using pc As New PerformanceCounter("Process", "Working Set - Private", myProcessName)
 
-        ' RawValue is in bytes, and dividing by 1,000,000 gives decimal megabytes with a fraction.
-        ' Example: 52,428,800 bytes shows as "Memory: 52.4288 MB".
-        lblmemory.Text = String.Format("Memory: {0} MB", pc.RawValue / 1000000)
+            ' RawValue is in bytes, and dividing by 1,000,000 gives decimal megabytes with a fraction.
+            ' Example: 52,428,800 bytes shows as "Memory: 52.4288 MB".
+            lblmemory.Text = String.Format("Memory: {0} MB", pc.RawValue / 1000000)
+        End Using
     End Sub
 
     Private Sub DisplayInfo_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles DisplayInfo.ItemClick
