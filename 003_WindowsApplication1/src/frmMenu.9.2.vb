@@ -186,7 +186,7 @@ Partial Public Class frmMenu
 
             '-- Doing visible for grant screens
 
-            If Not dt Is Nothing And dt.Rows.Count > 0 Then
+            If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
                 ' Matches each row's ccontrolname to a bar item's Name. Rows naming no item are
                 ' dropped. A name returned by several rows only sets the same item visible more
                 ' than once. ToList runs the join fully before any visibility changes.
@@ -230,7 +230,8 @@ Partial Public Class frmMenu
             If Me.WindowState = FormWindowState.Minimized Or ActiveForm Is Nothing Then
                 ntmcount += 1
                 ' Equality rather than >= means the prompt fires once per count. ntmcount keeps
-                ' growing afterwards and does not match again until LostFocus resets it to zero.
+                ' growing afterwards and does not match again until it is reset to zero when the
+                ' menu is active again or on LostFocus.
                 If ntmcount = gnidletime Then
                     XtraMessageBox.Show("Application was minimised for last " & gnidletime, "ZENSATRO: Wait state")
                     Dim dlg As New frmIdle
@@ -238,6 +239,7 @@ Partial Public Class frmMenu
                     Beep()
                 End If
             Else
+                ntmcount = 0
                 If ActiveForm Is Nothing Then Return
                 ' Skipped while the idle dialog itself is active, so an open frmIdle does not
                 ' stack a second prompt.
