@@ -63,6 +63,6 @@ Partial Class frmMenu
     ''' Lock. Test that bit with And 1 instead of comparing the whole value, because the high-order
     ''' bit is also set while the key is held down.
     ''' </summary>
-    Public Declare Function GetKeyState Lib "user32" Alias "GetKeyState" (ByVal nVirtKey As Long) As Integer
+    Public Declare Function GetKeyState Lib "user32" Alias "GetKeyState" (ByVal nVirtKey As Integer) As Integer
 
 End Class
