@@ -308,10 +308,9 @@ Public Class frmMenuSec
             Dim strfilename As String
             Dim sw As System.IO.StreamWriter
             Dim str As String
-            ' The name depends only on the current second, so there are at most 60 file names. For
-            ' example, a save at 10:15:42 writes "rights42.txt". The False argument means an
-            ' existing file with that name is overwritten.
-            strfilename = "rights" + System.DateTime.Now.Second.ToString() + ".txt"
+            ' The name carries a new GUID, so each save writes a file of its own. The False
+            ' argument means an existing file with that name is overwritten.
+            strfilename = "rights" + System.Guid.NewGuid().ToString("N") + ".txt"
             strfilename = strfilename.ToLower()
             strpath = gTextFilePath + "\"
             sw = New System.IO.StreamWriter(strpath + strfilename, False, System.Text.Encoding.Default)
@@ -334,6 +333,12 @@ Public Class frmMenuSec
 
             WaitForm.Instance.SetLoadingMsg = "Applying Rights"
             Dim ret As Boolean = WriteAllTextToFtpServer(gTextFilePath, strfilename)
+            If Not ret Then
+                WaitForm.Instance.Visible = False
+                XtraMessageBox.Show("Rights file could not be uploaded...", gc_DIALOG_MESSAGE_TITLE & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Cursor.Current = Cursors.Arrow
+                Exit Sub
+            End If
             WaitForm.Instance.SetLoadingMsg = "Saving.."
             Dim ParameterList As New ArrayList
             ' Each parameter is passed as a single "name=value" string.
@@ -443,8 +448,8 @@ Public Class frmMenuSec
             e.Cancel = True
             Exit Sub
         End If
-        If Not UserCodeExist(ctxtOperator.Text) Then
-            Dim ctxtFocus As Boolean = ctxtOperator.Focus()
+        If ctxtUser.Text.Trim <> "" AndAlso Not UserCodeExist(ctxtUser.Text) Then
+            Dim ctxtFocus As Boolean = ctxtUser.Focus()
             Exit Sub
         End If
     End Sub
