@@ -167,6 +167,7 @@ Public Class frmNORBENORegionMast
 
             WaitForm.Instance("Please Wait...", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("Please Wait...", Nothing) = False
             Call Common.ErrorHandler(ex, Me)
         End Try
     End Sub
@@ -297,6 +298,8 @@ Public Class frmNORBENORegionMast
 
         Catch ex As Exception
             Call Common.ErrorHandler(ex, Me)
+        Finally
+            clsSrch.Dispose()
         End Try
     End Sub
 
@@ -357,6 +360,8 @@ Public Class frmNORBENORegionMast
 
         Catch ex As Exception
             Call Common.ErrorHandler(ex, Me)
+        Finally
+            clsSrch.Dispose()
         End Try
     End Sub
 
