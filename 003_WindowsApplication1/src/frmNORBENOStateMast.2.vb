@@ -12,7 +12,7 @@ Imports DevExpress.XtraEditors.DXErrorProvider
 
 ''' <summary>
 ''' Maintenance form for state code and name. mCucat holds the mode: "I" insert, "U" update, "D"
-''' delete, "R" after refresh, "X" after a declined or cancelled save. The same value is sent to
+''' delete, "R" after refresh, "X" after a cancelled save. The same value is sent to
 ''' SP_IDBISTATEMAST as iuact.
 ''' </summary>
 Public Class frmNORBENOStateMast
@@ -97,7 +97,7 @@ Public Class frmNORBENOStateMast
         ' KeyPreview is on in the designer, so Esc reaches the form even while an editor has
         ' focus.
         If e.KeyChar = ChrW(Keys.Escape) Then
-            mCucat = "R"
+            If mCucat <> "I" AndAlso mCucat <> "U" Then mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -115,7 +115,7 @@ Public Class frmNORBENOStateMast
             Dim lcStr As String
 
             lcStr = ""
-            lcStr += " Select Role From Session_roles Where Role In ('DBA') "
+            lcStr += " Select Role From Session_roles Where Role In ('DBA','BRANCHMASTERADD','BRANCHMASTEREDIT','BRANCHMASTERDELETE') Order By Decode(Role, 'DBA', 0, 1) "
             loDr = moLdconn.LD_DataReader(lcStr, gcUserId, gcUserPass, gcDataString(0), LcErrStr, Nothing)
             ' A DBA role adds all four editing buttons and then stops reading. The flag stays
             ' False for a DBA, so Save is not added twice at the flag check below.
@@ -140,6 +140,7 @@ Public Class frmNORBENOStateMast
                     blnBRANCHMASTERADD = True
                 End If
             Loop
+            loDr.Close()
             ' Save is offered only when an add, edit or delete role was seen. Find, Browse and
             ' Exit are offered to every user.
             If blnBRANCHMASTERADD Then laButtons.Add("&Save$3")
@@ -167,10 +168,11 @@ Public Class frmNORBENOStateMast
             WaitForm.Instance("Loading...", Nothing) = False
 
         Catch Ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             Dim lnLineNo As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(Ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(Ex.StackTrace, ":line").Index) > 0 Then
-                    lnLineNo = CInt(Ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(Ex.StackTrace, ":line").Index + 6))
+                    lnLineNo = CInt(Val(System.Text.RegularExpressions.Regex.Match(Ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " + Ex.Message + vbNewLine + _
@@ -454,6 +456,7 @@ Public Class frmNORBENOStateMast
                 End If
             Next
             FillDNFillDisplay()
+            FillGrid()
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
@@ -526,7 +529,6 @@ Public Class frmNORBENOStateMast
             moLdcommFunc.LD_EnableChange(Me, True)
             ' The code editor is re-enabled only for an insert. An edit keeps the key locked.
             ctxtStateCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf LcResult = vbCancel Then
             ' Cancel discards the edits and returns to browse mode on the grid's focused row, or
             ' on the first row if none is focused.
@@ -711,7 +713,7 @@ Public Class frmNORBENOStateMast
     Private Sub grConNORBENOStateMaster_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grConNORBENOStateMaster.Click
         Dim LnCurrentRow As Integer
         LnCurrentRow = grVwNORBENOStateMaster.GetFocusedDataSourceRowIndex()
-        If LnCurrentRow > 0 Then
+        If LnCurrentRow >= 0 AndAlso DNFillDisplay.Enabled Then
             DNFillDisplay.Position = grVwNORBENOStateMaster.GetFocusedDataSourceRowIndex()
             DisplayRecords(moDataTable.Rows(LnCurrentRow).Item(0).ToString)
         End If
@@ -721,7 +723,7 @@ Public Class frmNORBENOStateMast
         Dim LnCurrentRow As Integer
         LnCurrentRow = grVwNORBENOStateMaster.GetFocusedDataSourceRowIndex()
         ' The auto-filter row, or having no focused row, gives a negative index and is skipped.
-        If LnCurrentRow >= 0 Then
+        If LnCurrentRow >= 0 AndAlso DNFillDisplay.Enabled Then
             DNFillDisplay.Position = LnCurrentRow
             DisplayRecords(moDataTable.Rows(LnCurrentRow).Item(0).ToString)
         End If
