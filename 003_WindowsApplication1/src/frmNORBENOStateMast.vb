@@ -31,7 +31,7 @@ Public Class frmNORBENOStateMast
 
     Public Sub New()
         ' The wait form is shown before the controls are built and is closed at the end of Load's
-        ' Try block.
+        ' Try block or in its Catch.
         WaitForm.Instance("Loading...", Me) = True
         InitializeComponent()
     End Sub
@@ -50,7 +50,6 @@ Public Class frmNORBENOStateMast
         ' KeyPreview is on in the designer, so Escape reaches the form even when a text box has
         ' focus.
         If e.KeyChar = ChrW(Keys.Escape) Then
-            lcInputString = "BROWSE"
             RaiseEvent EVE_Undo()
         End If
     End Sub
@@ -106,6 +105,7 @@ Public Class frmNORBENOStateMast
                     lcBoolResult = True
                 End If
             Loop
+            lcDR.Close()
             If lcBoolResult Then
                 lcResults.Add("SAVE")
             End If
@@ -146,13 +146,14 @@ Public Class frmNORBENOStateMast
 
             WaitForm.Instance("Loading...", Nothing) = False
         Catch lcExcep As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             Dim pnErrorLineNo As Integer
             ' The line number is parsed from six characters past the ERR_Line match, so that
             ' constant and this offset must change together. When nothing matches, pnErrorLineNo
             ' stays 0.
             If System.Text.RegularExpressions.Regex.IsMatch((lcExcep.StackTrace), (ERR_Line)) Then
                 If Val(System.Text.RegularExpressions.Regex.Match(lcExcep.StackTrace, ERR_Line).Index) > 0 Then
-                    pnErrorLineNo = CInt(lcExcep.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(lcExcep.StackTrace, ERR_Line).Index + 6))
+                    pnErrorLineNo = CInt(Val(lcExcep.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(lcExcep.StackTrace, ERR_Line).Index + 6)))
                 End If
             End If
 
@@ -583,7 +584,6 @@ Public Class frmNORBENOStateMast
             ' is new.
             ctxtStateCode.Enabled = IIf(lcInputString = "ADD", True, False)
 
-            lcInputString = "PROCEED"
         ElseIf playchoice = MsgBoxResult.Cancel Then
             lcInputString = "PROCEED"
             cLDCommonfunction.LD_ClearControls(Me)
@@ -793,7 +793,7 @@ Public Class frmNORBENOStateMast
         Dim lccurlocater As Integer = 0
         lccurlocater = grVwNORBENOStateMaster.GetFocusedDataSourceRowIndex()
 
-        If lccurlocater > 0 Then
+        If lccurlocater > 0 AndAlso DNFillDisplay.Enabled Then
             DNFillDisplay.Position = grVwNORBENOStateMaster.GetFocusedDataSourceRowIndex()
             rowTransaction(lcDt1.Rows(lccurlocater).Item(0).ToString)
 
@@ -807,7 +807,7 @@ Public Class frmNORBENOStateMast
 
         ' The index is negative when no data row has focus, for example when the auto filter row
         ' is focused. The guard keeps lcDt1.Rows from being read at a negative index.
-        If lccurlocater >= 0 Then
+        If lccurlocater >= 0 AndAlso DNFillDisplay.Enabled Then
             DNFillDisplay.Position = lccurlocater
             rowTransaction(lcDt1.Rows(lccurlocater).Item(0).ToString)
         End If
