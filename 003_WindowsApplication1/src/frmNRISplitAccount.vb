@@ -142,7 +142,8 @@ Public Class frmNRISplitAccount
                 If frmMenu.Cmdlg.FileName = "" Then Exit Sub
                 ' SafeFileName holds only the name, without the folder. The folder is passed
                 ' separately to LD_FileCopy.
-                WebFileName = frmMenu.Cmdlg.SafeFileName
+                WebFileName = ""
+                Dim SelectedFileName As String = frmMenu.Cmdlg.SafeFileName
                 fileSavedPath = frmMenu.Cmdlg.FileName
                 ' This local hides the field of the same name, so the field keeps the value set in
                 ' Load.
@@ -153,7 +154,8 @@ Public Class frmNRISplitAccount
                     DestinationFolder = Trim(LoggedBranchCode).TrimEnd("/") + "/" + LoggedbankCode.Trim + "/"
                 End If
                 Dim SourceFilePath As String = System.IO.Path.GetDirectoryName(fileSavedPath)
-                If Not LD_FileCopy(SourceFilePath, WebFileName) Then Exit Sub
+                If Not LD_FileCopy(SourceFilePath, SelectedFileName) Then Exit Sub
+                WebFileName = SelectedFileName
                 Dim Result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("File Selected Successfuly.", "Import Excel in " + Me.Text, MessageBoxButtons.OK)
 
             End If
