@@ -162,9 +162,9 @@ Partial Public Class FrmNSDLCharges
     Private Sub chkLeave(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Ldresult As String
         Try
-            ' RTrim makes an all-space key count as blank. AddRecord sets recordselected to "", so
-            ' the default check below applies only while a loaded record's key is held.
-            If RTrim(recordselected) = "" Then
+            ' An unticked box needs no check. The default check below applies both to a new record
+            ' and to a loaded one.
+            If Not chkDefault.Checked Then
                 Exit Sub
             End If
             If chkDefault.Checked Then
