@@ -93,7 +93,7 @@ Partial Public Class FrmNSDLCharges
                     End If
                 End If
 
-                mFlags = mFlags & grvwCharges.GetRowCellValue(i, "CHGS_ACCT_CD").ToString.Trim & ";"
+                mFlags = mFlags & ";" & grvwCharges.GetRowCellValue(i, "CHGS_ACCT_CD").ToString.Trim & ";"
                 mFlags = mFlags & grvwCharges.GetRowCellValue(i, "SCHM_CD").ToString.Trim & ";"
                 If IsDBNull(grvwCharges.GetRowCellValue(i, "GST_SUPPLY_STATE_CODE")) Then
                     mFlags = mFlags & ";"
@@ -116,6 +116,7 @@ Partial Public Class FrmNSDLCharges
             Print(1, "END*")
             FileClose(1)
         Catch ex As Exception
+            FileClose(1)
             ExMsgBox(ex, Me)
         End Try
     End Sub
