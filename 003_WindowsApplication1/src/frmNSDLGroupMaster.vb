@@ -206,8 +206,8 @@ Partial Public Class FrmNSDLGroupMaster
         Dim focusRow As DataRow = grVWAllData.GetFocusedDataRow()
         Dim lcGrpCode As String = focusRow(SQL_Grp_Code_Field).ToString
         Dim lcFirmNo As String = focusRow(SQL_FIRMNO_FIELD).ToString
-        ' The group code is quoted through STR_INVERT_COMMA, which is the form FindIndex expects.
-        FindIndex(String.Format(STR_INVERT_COMMA, lcGrpCode), lcFirmNo, True, True)
+        ' The group code goes into the same row filter that Browse and Find build for FindIndex.
+        FindIndex(SQL_GRP_FROM & lcGrpCode & SQL_Pre_Post, lcFirmNo, True, True)
     End Sub
 
     Public Overrides Sub FillDNFillDisplay()
@@ -241,7 +241,7 @@ Partial Public Class FrmNSDLGroupMaster
 
         Dim lcdpid As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, SQL_FIRMNO_FIELD)
         Dim lcGrpCode As String = ctxtGroupCode.Text
-        FindIndex(String.Format(STR_INVERT_COMMA, lcGrpCode), lcdpid, False, True)
+        FindIndex(SQL_GRP_FROM & lcGrpCode & SQL_Pre_Post, lcdpid, False, True)
     End Sub
 
 #Region "Command Bar Button Events On Visible & Invisible "
@@ -285,7 +285,7 @@ Partial Public Class FrmNSDLGroupMaster
             ' The handler is attached only while the dialog is open and is detached afterwards.
             AddHandler frmBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
             Dim pcContinue As DialogResult = .ShowDialog(Me)
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then .Dispose() : Exit Sub
         End With
         ' Piece 1 of the browse result is the group code. The firm comes from the browse grid's
         ' focused row.
@@ -296,6 +296,7 @@ Partial Public Class FrmNSDLGroupMaster
             FindIndex(lcDPDTL, foundRowValue, True, False)
         End If
         RemoveHandler frmBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        frmBrowse.Dispose()
         frmBrowse = Nothing
     End Sub
 
@@ -329,6 +330,7 @@ Partial Public Class FrmNSDLGroupMaster
             FindIndex(lcDPDTL, cSplit(4), True, False)
         End If
         RemoveHandler frmSearch.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        frmSearch.Dispose()
         frmSearch = Nothing
     End Sub
 
@@ -337,7 +339,7 @@ Partial Public Class FrmNSDLGroupMaster
         Dim daleteReturnString As String = String.Empty
         ' Delete goes through the same procedure call as save. Whatever text comes back is shown
         ' whenever it is not blank.
-        If GetInsertQuery(daleteReturnString) Then CommonAfterOperation(grVwFirmDetails)
+        If GetInsertQuery(daleteReturnString) Then CommonAfterOperation(grVwFirmDetails) Else Exit Sub
         If Not daleteReturnString.Equals(mBlank) Then ShowMessageBox(daleteReturnString, Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
     End Sub
     Private Sub CmdEdit_Click()
