@@ -31,11 +31,12 @@ Partial Public Class frmNSDLPOAModification
             Mresponses = XtraMessageBox.Show("Do You Want Files to be Generated for transmission to NSDL", "From " & Me.Text, MessageBoxButtons.YesNoCancel)
             ' 6, 7 and 2 are DialogResult.Yes, No and Cancel.
             If Mresponses = 6 Then
-                ' The hh format is 12-hour, so runs at the same clock time in the morning and the
-                ' evening produce the same name. With append set to False, the earlier file is
-                ' overwritten.
-                filename = "POAvideo" & Now.ToString("ddMMyyyyhhmm") & Requestid
+                ' The HH format is 24-hour, so runs at the same clock time in the morning and the
+                ' evening produce different names. With append set to False, a file of the same
+                ' name is overwritten.
+                filename = "POAvideo" & Now.ToString("ddMMyyyyHHmm") & Requestid
                 writer = New StreamWriter(gebatpath & filename, False, System.Text.Encoding.Default)
+                Try
                 grvwnsdlpoadet.CloseEditor()
                 Dim blnyn As Boolean = grvwnsdlpoadet.ValidateEditor()
                 With grvwnsdlpoadet
@@ -74,7 +75,9 @@ Partial Public Class frmNSDLPOAModification
                     Next
                 End With
                 writer.WriteLine("")
+                Finally
                 writer.Close()
+                End Try
                 ' If the file was not created, the routine stops without any message.
                 If LDModule.gfileexists(gebatpath, filename) = False Then Exit Sub
                 Dim lsfilelist As New ArrayList
@@ -153,10 +156,10 @@ Partial Public Class frmNSDLPOAModification
             poacl_Module.mcloption = "CLIENTCODESEARCH"
             poacl_Module.MdiParent = Nothing
             poacl_Module.StartPosition = FormStartPosition.Manual
-            ' Manual placement of a form without a parent uses screen coordinates. A 1000x600 form
-            ' therefore puts the dialog's corner at (500,300) on screen, not inside this form.
-            Dim fcx As Integer = Me.Width / 2
-            Dim fcy As Integer = Me.Height / 2
+            ' Manual placement of a form without a parent uses screen coordinates, so the
+            ' position is taken from this form's screen position to centre the dialog on it.
+            Dim fcx As Integer = Me.PointToScreen(Point.Empty).X + (Me.ClientSize.Width - poacl_Module.Width) \ 2
+            Dim fcy As Integer = Me.PointToScreen(Point.Empty).Y + (Me.ClientSize.Height - poacl_Module.Height) \ 2
             poacl_Module.Location = New Point(fcx, fcy)
             Dim mbs As DialogResult = poacl_Module.ShowDialog(Me)
             ' An empty code means no client was picked, so nothing is reloaded.
