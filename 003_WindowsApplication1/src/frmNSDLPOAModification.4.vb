@@ -52,7 +52,7 @@ Partial Public Class frmNSDLPOAModification
         Me.rpitemgridlookupcssdlvno.NullText = ""
         Me.rpitemcmbboxndsltransmode.NullText = ""
         ' The column 0 holder list is built from the second and third holder boxes as they are
-        ' now, before setNSDLClientTransaction fills them.
+        ' now, and is built again once setNSDLClientTransaction fills them.
         clickedItemgrid(LDAuthentication.gNSDLMODIGroupAction)
         clickedItemgrid(LDAuthentication.gNSDLMODIGroupID)
         clickedItemgrid(LDAuthentication.gNSDLMODIGroupTranType)
@@ -72,6 +72,7 @@ Partial Public Class frmNSDLPOAModification
                 setNSDLClientTransaction(m_cmbclientleader_changecode)
                 getComboClientCode(CStr(LDAuthentication.gCurrPartyCode))
                 getNSDLPOAGridDetails(CStr(LDAuthentication.gCurrPartyCode))
+                clickedItemgrid(LDAuthentication.gNSDLMODIGroupID)
 
             End If
             Me.lib.LD_EnableChange(Me, False)
