@@ -237,9 +237,9 @@ Partial Public Class frmNSDLPOAModification
                 Else
                     ' The getMessage(2538814) cell takes priority. Only one of the two
                     ' first-character copies happens per focus change, e.g. "Yes" stores "Y".
-                    If (grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, getMessage(2538814))) <> "" Then
+                    If Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, getMessage(2538814))) <> "" Then
                         grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, getMessage(2538979), (grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, getMessage(2538814))).ToString.Substring(0, 1))
-                    ElseIf (grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, getMessage(2538837))) <> "" Then
+                    ElseIf Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, getMessage(2538837))) <> "" Then
                         grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, getMessage(1890983), (grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, getMessage(2538837))).ToString.Substring(0, 1))
                     End If
                 End If
