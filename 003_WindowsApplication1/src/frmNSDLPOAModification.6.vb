@@ -45,7 +45,7 @@ Partial Public Class frmNSDLPOAModification
                 Exit Sub
             End If
             If grvwnsdlpoadet.FocusedRowHandle < 0 Then Exit Sub
-            If e.PrevFocusedColumn.FieldName = "MAPINID" Then
+            If e.PrevFocusedColumn Is Nothing OrElse e.PrevFocusedColumn.FieldName = "MAPINID" Then
             Else
                 If grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "MAPINID").ToString().Trim() <> "" Then
                     Dim mskeyname As String
@@ -74,7 +74,7 @@ Partial Public Class frmNSDLPOAModification
                         If checkvalue(msqrystr, isinvalue, mskeyname) Then
                             grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "ISINNO", mskeyval)
                         End If
-                    ElseIf grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "DATE") <> "" Then
+                    ElseIf Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "DATE")) <> "" Then
                         If grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "DATE") <> "" Then
                             grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "EXPIRYDATE", grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "DATE").ToString().Substring(0, 1))
                             If grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "DATE").Trim = "I" Then
