@@ -542,7 +542,7 @@ Public Class FrmLdCtclBranch
     Private Sub FrmLdCtclBranch_frmExcel() Handles Me.frmExcel
         ' The ddMMyyHHmmss stamp gives twelve digits, so exports made at least a second apart get
         ' different file names.
-        Dim Location As String = "CtclBranchMast_" & Now.ToString("ddMMyyHHmmss") & ".xls"
+        Dim Location As String = "CtclBranchMast_" & Now.ToString("ddMMyyHHmmss") & ".xlsx"
         grvwCtclBranch.ExportToXlsx(gcLocalOutPutFolder & "\" & Location)
         Call Format_GridExcelfile(gcLocalOutPutFolder & "\" & Location, "Ctcl Branch Master", "A1:E8", grvwCtclBranch.Columns.Count, grvwCtclBranch.RowCount, "")
     End Sub

@@ -611,7 +611,7 @@ Public Class FrmLdIPMaster
         Dim lsfilename As String
         ' The timestamp to the second keeps each export's file name distinct unless two exports
         ' fall in the same second.
-        lsfilename = "CtclIPMast_" + Now.ToString("ddMMyyHHmmss") + ".xls"
+        lsfilename = "CtclIPMast_" + Now.ToString("ddMMyyHHmmss") + ".xlsx"
         grvwIPMaster.ExportToXlsx(gcLocalOutPutFolder & "\" & lsfilename)
         ' The export follows the view, so an active auto-filter limits the rows written and
         ' RowCount passed here.

@@ -629,7 +629,7 @@ Public Class FrmLdIpAndBranchMaster
             Dim lcFileName As String
             ' The timestamp is twelve digits to the second, so two exports within the same second
             ' get the same file name.
-            lcFileName = "CtclIPBranchMast_" + Now.ToString("ddMMyyHHmmss") + ".xls"
+            lcFileName = "CtclIPBranchMast_" + Now.ToString("ddMMyyHHmmss") + ".xlsx"
 
             grvwipbranch.ExportToXlsx(gcLocalOutPutFolder + "\" + lcFileName)
             Format_GridExcelfile(gcLocalOutPutFolder + "\" + lcFileName, Me.Text, "A1:G8", grvwipbranch.Columns.Count, grvwipbranch.RowCount, "")

@@ -657,7 +657,7 @@ Public Class FrmldBranchCtclLimit
     Private Sub FrmldBranchCtclLimit_frmExcel() Handles Me.frmExcel
         ' The timestamp has one-second resolution, so two exports within the same second use the
         ' same file name.
-        Dim lcfilen As String = "Branch_ctcl_limit" & "_" & Now.ToString("ddMMyyHHmmss") & ".xls"
+        Dim lcfilen As String = "Branch_ctcl_limit" & "_" & Now.ToString("ddMMyyHHmmss") & ".xlsx"
         grvwbranchctcllimit.ExportToXlsx(gcLocalOutPutFolder & "\" & lcfilen)
         Call Format_GridExcelfile(gcLocalOutPutFolder & "\" & lcfilen, "Investor Group Details", "A1:G8", grvwbranchctcllimit.Columns.Count, grvwbranchctcllimit.RowCount, "")
     End Sub

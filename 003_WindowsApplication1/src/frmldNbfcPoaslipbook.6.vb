@@ -173,7 +173,7 @@ Partial Public Class frmldNbfcPoaslipbook
     End Sub
     Private Sub frmldNbfcPoaslipbook_frmExcel() Handles Me.frmExcel
         ' The timestamp to the second gives each export a distinct file name.
-        Dim lcfilename As String = "NBFCPOA_" & Now.ToString("ddMMyyHHmmss") & ".xls"
+        Dim lcfilename As String = "NBFCPOA_" & Now.ToString("ddMMyyHHmmss") & ".xlsx"
         Try
             grvwBookDetails.ExportToXlsx(gcLocalOutPutFolder & "\" & lcfilename)
             generalmodule.Format_GridExcelfile(gcLocalOutPutFolder & "\" & lcfilename, "NBFC POA Slip Book Details", "A1:H8", grvwBookDetails.Columns.Count, grvwBookDetails.RowCount, "")
