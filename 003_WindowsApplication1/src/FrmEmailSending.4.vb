@@ -19,7 +19,7 @@ Partial Public Class FrmEmailSending
             Case "Data"
                 ' The Report folder must already exist, or the StreamWriter constructor throws;
                 ' GetPath does not catch it. An existing file of the same name is overwritten.
-                lcFileName = Application.StartupPath & "\Report\Data" & Format(Now(), "dd-MMM-yyyy hhmmss") & ".csv"
+                lcFileName = Application.StartupPath & "\Report\Data" & Format(Now(), "dd-MMM-yyyy HHmmss") & ".csv"
                 Dim sw As New StreamWriter(lcFileName)
                 For i As Integer = 0 To GrVwMain.Columns.Count - 1
                     Path = Path & GrVwMain.Columns(i).FieldName & ","
@@ -50,7 +50,7 @@ Partial Public Class FrmEmailSending
                 Next
                 sw.Close()
             Case "Data_With Retrival"
-                lcFileName = Application.StartupPath & "\Report\Data_With_Ret" & Format(Now(), "dd-MMM-yyyy hhmmss") & ".csv"
+                lcFileName = Application.StartupPath & "\Report\Data_With_Ret" & Format(Now(), "dd-MMM-yyyy HHmmss") & ".csv"
                 Dim sw As New StreamWriter(lcFileName)
                 For i As Integer = 0 To GrVwMain.Columns.Count - 1
                     Path = Path & GrVwMain.Columns(i).FieldName & ","
@@ -73,7 +73,7 @@ Partial Public Class FrmEmailSending
 
 
             Case "Physical"
-                lcFileName = Application.StartupPath & "\Report\Physi" & Format(Now(), "dd-MMM-yyyy hhmmss") & ".csv"
+                lcFileName = Application.StartupPath & "\Report\Physi" & Format(Now(), "dd-MMM-yyyy HHmmss") & ".csv"
                 Dim sw As New StreamWriter(lcFileName)
                 For i As Integer = 0 To GrVwMain.Columns.Count - 1
                     Path = Path & GrVwMain.Columns(i).FieldName & ","
@@ -93,7 +93,7 @@ Partial Public Class FrmEmailSending
                 sw.Close()
 
             Case "Data Latest"
-                lcFileName = Application.StartupPath & "\Report\Data_Latest" & Format(Now(), "dd-MMM-yyyy hhmmss") & ".csv"
+                lcFileName = Application.StartupPath & "\Report\Data_Latest" & Format(Now(), "dd-MMM-yyyy HHmmss") & ".csv"
                 Dim sw As New StreamWriter(lcFileName)
                 For i As Integer = 0 To GrVwMain.Columns.Count - 1
                     Path = Path & GrVwMain.Columns(i).FieldName & ","
@@ -116,7 +116,7 @@ Partial Public Class FrmEmailSending
                 Next
                 sw.Close()
             Case "All Data"
-                lcFileName = Application.StartupPath & "\Report\AllData" & Format(Now(), "dd-MMM-yyyy hhmmss") & ".csv"
+                lcFileName = Application.StartupPath & "\Report\AllData" & Format(Now(), "dd-MMM-yyyy HHmmss") & ".csv"
                 Dim sw As New StreamWriter(lcFileName)
                 For i As Integer = 0 To GrVwMain.Columns.Count - 1
                     Path = Path & GrVwMain.Columns(i).FieldName & ","
@@ -155,7 +155,7 @@ Partial Public Class FrmEmailSending
             ' Spaces become underscores, so "Audit log" gives the prefix Audit_log and "Checkout -
             ' Checkin log" gives Checkout_-_Checkin_log. The time stamp follows the prefix
             ' directly.
-            lcFileName = Application.StartupPath & "\Report\" & lcoption.Replace(" ", "_") & Format(Now(), "dd-MMM-yyyy hhmmss") & ".csv"
+            lcFileName = Application.StartupPath & "\Report\" & lcoption.Replace(" ", "_") & Format(Now(), "dd-MMM-yyyy HHmmss") & ".csv"
             Dim sw As New StreamWriter(lcFileName)
             For i As Integer = 0 To GrVwMain.Columns.Count - 1
                 Path = Path & GrVwMain.Columns(i).FieldName & ","

@@ -249,9 +249,8 @@ Public Class FrmLDOpeningBalance
             Dim dtObBal As New DataTable
             dtObBal = grConOpeningBalance.DataSource
             Dim lcString As String = ""
-            ' All three files share this stamp, so the procedure gets matching names. hh is the
-            ' 12-hour clock, so saves twelve hours apart on the same day produce the same stamp.
-            Dim lcFileStamp As String = Format(Now, "ddMMyyyyhhmmss") & ".csv"
+            ' All three files share this stamp, so the procedure gets matching names.
+            Dim lcFileStamp As String = Format(Now, "ddMMyyyyHHmmss") & ".csv"
             Dim gcSaveFileObNameIn As String = "FOpeningBalance" & lcFileStamp
             Dim gcSaveFileLedNameIn As String = ""
             Dim gcSaveFileLedDescNameIn As String = ""

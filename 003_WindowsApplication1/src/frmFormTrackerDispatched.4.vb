@@ -35,7 +35,7 @@ Partial Public Class frmFormTrackerDispatched
                 filename = grvwSelectedCourier.GetRowCellValue(i, "Courier_Number").ToString & ","
             Next
 
-            ltmstring = Format(Now, "ddMMyyyyhhmmss") & "sub.csv"
+            ltmstring = Format(Now, "ddMMyyyyHHmmss") & "sub.csv"
 
             txtmessage = sFnxPath.Appstartuppath & "\" & ltmstring
 

@@ -125,10 +125,9 @@ Partial Public Class frmLdFamilysetting
             End If
 
             MailSubject = strWhoIam()
-            ' hh is the 12-hour hour, so 2 AM and 2 PM give the same digits. The final name is
-            ' DealerMaster, then the strWhoIam() text, then day, month, year, hour, minute, second
-            ' and .txt.
-            FilePath = Format(Now, "ddMMyyyyhhmmss") + ".txt"
+            ' The final name is DealerMaster, then the strWhoIam() text, then day, month, year,
+            ' hour (24-hour), minute, second and .txt.
+            FilePath = Format(Now, "ddMMyyyyHHmmss") + ".txt"
             FilePath = MailSubject + FilePath
 
             ToMailAdd = "DealerMaster" & FilePath

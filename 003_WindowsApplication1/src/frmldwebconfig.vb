@@ -167,7 +167,7 @@ Public Class frmldwebconfig
             Dim lcpath As String = tpath()
             ' The file name is "webconfig" followed by tpath(), the timestamp and ".xml". The file
             ' is written under Path\Reports\.
-            lcReldate = Format(Now, "yyyyMMddhhmmss") & ".xml"
+            lcReldate = Format(Now, "yyyyMMddHHmmss") & ".xml"
             lcReldate = lcpath & lcReldate
             lcFILENAME = "webconfig" & lcReldate
             ' False overwrites any file with the same name. Encoding.Default is the system ANSI

@@ -158,7 +158,7 @@ Partial Public Class frmutigroupmaster
         Dim i As Integer = 0
         'Backup the Record before Action
         Try
-            DF_SavFile1 = gc_Savfile_UserRight_Mst + Now.ToString("ddMMyyyhhmmss") + ".sav"
+            DF_SavFile1 = gc_Savfile_UserRight_Mst + Now.ToString("ddMMyyyHHmmss") + ".sav"
             ' Create the file, or overwrite if the file exists. 
             Dim sw As StreamWriter = New StreamWriter(gc_SavFilePath & "\" & DF_SavFile1, False, System.Text.Encoding.Default)
             pcdata = ""
@@ -200,7 +200,7 @@ Partial Public Class frmutigroupmaster
             ' Commits the pending row changes before the rows are read for the second file.
             dtclone.AcceptChanges()
 
-            DF_SavFile2 = gc_Savfile_UserRight_Det + Now.ToString("ddMMyyyhhmmss") + ".sav"
+            DF_SavFile2 = gc_Savfile_UserRight_Det + Now.ToString("ddMMyyyHHmmss") + ".sav"
 
             ' Create the file, or overwrite if the file exists. 
             sw = New StreamWriter(gc_SavFilePath & "\" & DF_SavFile2, False, System.Text.Encoding.Default)
