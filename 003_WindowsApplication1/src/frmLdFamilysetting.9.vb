@@ -112,10 +112,10 @@ Partial Public Class frmLdFamilysetting
                     strArr = Split(frmSearchdetails.pcSearchRetString, "|")
                     subbrkret = strArr(1)
 
+                    ' The value is written to whichever column has focus, so the same handler serves
+                    ' every sub-broker column of the view.
+                    grVwldsubbrk3and4.SetRowCellValue(grVwldsubbrk3and4.FocusedRowHandle, grVwldsubbrk3and4.FocusedColumn.FieldName, subbrkret)
                 End If
-                ' The value is written to whichever column has focus, so the same handler serves
-                ' every sub-broker column of the view.
-                grVwldsubbrk3and4.SetRowCellValue(grVwldsubbrk3and4.FocusedRowHandle, grVwldsubbrk3and4.FocusedColumn.FieldName, subbrkret)
                 ' Focus goes back to the grid after the modal dialog, so editing can carry on from
                 ' the keyboard.
                 Dim test As Boolean = grVwldsubbrk3and4.Focus()
@@ -151,8 +151,8 @@ Partial Public Class frmLdFamilysetting
                     strArr = Split(frmSearchdetails.pcSearchRetString, "|")
                     subbrkret = strArr(1)
 
+                    grVwldsubbrk1and2.SetRowCellValue(grVwldsubbrk1and2.FocusedRowHandle, grVwldsubbrk1and2.FocusedColumn.FieldName, subbrkret)
                 End If
-                grVwldsubbrk1and2.SetRowCellValue(grVwldsubbrk1and2.FocusedRowHandle, grVwldsubbrk1and2.FocusedColumn.FieldName, subbrkret)
                 Dim test As Boolean = grVwldsubbrk1and2.Focus()
             End If
         Catch ex As Exception
@@ -185,6 +185,8 @@ Partial Public Class frmLdFamilysetting
             End If
         Catch ex As Exception
             exphandle(ex, Me)
+        Finally
+            frmSearchdetails.Dispose()
         End Try
     End Sub
     Private Sub strbranchRMtxt_KeyDown(sender As Object, e As KeyEventArgs)
@@ -208,6 +210,8 @@ Partial Public Class frmLdFamilysetting
 
         Catch ex As Exception
             exphandle(ex, Me)
+        Finally
+            frmSearchdetails.Dispose()
         End Try
     End Sub
     Private Sub txtbrokercdeESM_KeyDown(sender As Object, e As KeyEventArgs)
@@ -231,6 +235,8 @@ Partial Public Class frmLdFamilysetting
 
         Catch ex As Exception
             exphandle(ex, Me)
+        Finally
+            frmSearchdetails.Dispose()
         End Try
 
 
@@ -270,6 +276,8 @@ Partial Public Class frmLdFamilysetting
 
         Catch ex As Exception
             exphandle(ex, Me)
+        Finally
+            frmSearchdetails.Dispose()
         End Try
     End Sub
 
@@ -296,6 +304,8 @@ Partial Public Class frmLdFamilysetting
 
         Catch ex As Exception
             exphandle(ex, Me)
+        Finally
+            frmSearchdetails.Dispose()
         End Try
     End Sub
 
@@ -320,6 +330,8 @@ Partial Public Class frmLdFamilysetting
 
         Catch ex As Exception
             exphandle(ex, Me)
+        Finally
+            frmSearchdetails.Dispose()
         End Try
     End Sub
 
