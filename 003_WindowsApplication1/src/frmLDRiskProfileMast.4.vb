@@ -173,10 +173,10 @@ Partial Public Class frmLDRiskProfileMast
                 Case "First"
                     intPosition = dtAllDetails.Rows.Count - 1
 
-                Case "NextPage"
+                Case "Next", "NextPage"
                     intPosition = intPosition + 1
 
-                Case "PrevPage"
+                Case "Prev", "PrevPage"
                     intPosition = intPosition - 1
             End Select
             ' Navigation always reloads the firm list for the new position.
