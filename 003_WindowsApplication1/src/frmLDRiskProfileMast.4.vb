@@ -194,7 +194,7 @@ Partial Public Class frmLDRiskProfileMast
         End Try
     End Sub
 
-    Private Sub grvwRiskProfileDetails_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grvwRiskProfileDetails.KeyDown
+    Private Sub grvwRiskProfileDetails_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grvwRiskProfileDetails.KeyUp
         Try
             ' While a record is being created or edited, grid keys must not overwrite the entry
             ' fields.
