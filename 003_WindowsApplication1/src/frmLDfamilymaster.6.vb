@@ -253,6 +253,7 @@ Partial Public Class frmLDfamilymaster
                     Call LoadGridData(arr(0), arr(1))
                     Me.DNFillDisplay.Position = BR.pnNetPosition
                 End If
+                BR.Dispose()
             Else
                 Dim result As DialogResult = XtraMessageBox.Show("Code Not Given", "TELVIDEX TRUST" + " " + Me.Text, MessageBoxButtons.OK)
                 Exit Sub
