@@ -142,12 +142,14 @@ Partial Public Class frmLDfamilymaster
                     ' firm's code with the same family value.
                     Xma_query = fam.getLDFamilyMaster(ApplicationCode, 3, selectedRowIndex, leldfirmname.EditValue, DBType)
                     Ld = ModuleLevel.FillDataTable(Xma_query, constr, ProviderName, ConnectionParams(0), Xma, DBType)
-                    ' When no segment rows come back, the grid is not rebound and keeps whatever
-                    ' it showed before.
+                    ' When no segment rows come back, the grid is bound to the empty view so it
+                    ' shows nothing.
                     If Not Ld Is Nothing Then
                         If Ld.Rows.Count > 0 Then
                             grconldsegmentinformation.DataSource = Ld.DefaultView
                             FormatGridView(grVwldsegmentinformation)
+                        Else
+                            grconldsegmentinformation.DataSource = Ld.DefaultView
                         End If
                     End If
                 End If
