@@ -198,10 +198,9 @@ Partial Public Class FrmLdTerminalParameters
             Dim FirmNo As String = ""
             For i = 0 To GrVwFirmNumber.RowCount - 1
                 If GrVwFirmNumber.GetRowCellValue(i, "Select") = 1 Then
-                    ' The grid row number i is used to read moAllFirm, so the grid rows must stay
-                    ' in the same order as the table rows. Sorting or filtering the grid would
-                    ' pick the wrong firm.
-                    FirmNo += Replace(moAllFirm.Rows(i).Item("FirmNumber").ToString, "'", "''") & ","
+                    ' The grid row is turned into its moAllFirm row, so sorting or filtering the
+                    ' grid still picks the ticked firm.
+                    FirmNo += Replace(moAllFirm.Rows(GrVwFirmNumber.GetDataSourceRowIndex(i)).Item("FirmNumber").ToString, "'", "''") & ","
                 End If
             Next
             ' This turns the list into the inside of a SQL IN list. For example, "F1,F2," becomes
@@ -212,14 +211,16 @@ Partial Public Class FrmLdTerminalParameters
             Dim lcReturn As String = ""
             Dim moDt As New DataTable
 
-            ' Single quotes in the firm numbers and the exchange are doubled, so a value cannot
-            ' close the SQL literal early.
-            lcQuery = "select distinct termin.termin from termin where termin.firmnumber in ('" & FirmNo & "') and termin.exchange='" & Replace(CStr(LeExchange.EditValue), "'", "''") & "' "
+            ' Single quotes in the firm numbers, the exchange and the terminal are doubled, so a
+            ' value cannot close the SQL literal early.
+            lcQuery = "select distinct termin.termin from termin where termin.firmnumber in ('" & FirmNo & "') and termin.exchange='" & Replace(CStr(LeExchange.EditValue), "'", "''") & "' and termin.termin='" & Replace(cTxtTerminalNo.Text, "'", "''") & "' "
             moDt = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcReturn)
 
             If Not (moDt Is Nothing) Then
                 If moDt.Rows.Count > 0 Then
                     moccmToolTip.ShowToolTip(cTxtTerminalNo, "Terminal Code already exsit", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
+                    ' Only a new record is held in the box; in Modify the terminal's own row is found.
+                    If mcuact = "I" Then e.Cancel = True
                     cTxtTerminalNo.Focus()
                     Exit Sub
                 End If
