@@ -67,6 +67,7 @@ Partial Public Class frmUser
                 ' The procedure gets only the file name and directory, so the file must be
                 ' transferred first. If the transfer fails, the procedure is not called.
                 If Ftptransfer(gcLocalOutPutFolder, lcLocalFile) = False Then
+                    WaitForm.Instance("Loading...") = False
                     Exit Sub
                 End If
 
@@ -312,6 +313,7 @@ Partial Public Class frmUser
                 writer.Close()
 
                 If Ftptransfer(gcLocalOutPutFolder, lcLocalFile) = False Then
+                    WaitForm.Instance("Loading...") = False
                     Exit Sub
                 End If
 
