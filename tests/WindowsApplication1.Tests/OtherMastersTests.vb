@@ -605,6 +605,29 @@ Public Class OtherMastersTests
         End Using
     End Sub
 
+    ''' <summary>Master Label: a Save whose file transfer fails (no FTP host set) takes its saving wait form down.</summary>
+    <Fact>
+    Public Sub MasterLabelSaveHidesItsWaitFormWhenTheTransferFails()
+        Dim host = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gcHostname")
+        Dim given = host.GetValue(Nothing)
+        Dim opened = Me.Opened("mnulabel", "frmMasterLabel")
+        Dim screen = opened.Screen
+        Try
+            Dim firm = CType(Member(screen, "leldfirmname"), DevExpress.XtraEditors.LookUpEdit)
+            firm.Focus()
+            firm.EditValue = "1"
+            Doing(Sub() CType(Member(screen, "ccboMasterSelection"), Control).Focus())
+            Assert.Empty(Doing(Sub() CType(Member(screen, "hleRefresh"), DevExpress.XtraEditors.HyperLinkEdit).ShowBrowser()))
+            host.SetValue(Nothing, "")
+            Dim save = CType(Member(screen, "hleSave"), DevExpress.XtraEditors.HyperLinkEdit)
+            Assert.Equal({"Do You Want To Save", "FTP Port Number is not set. Enter it from Parameter option"}, Doing(Sub() save.ShowBrowser()))
+            Assert.DoesNotContain(Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)(), Function(f) f.Visible)
+        Finally
+            host.SetValue(Nothing, given)
+            Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>Profile Setting: edit the slab display and the number of checkers, test the connections, save.</summary>
     <Fact>
     Public Sub ProfileSettingSavesAfterItsConnectionTest()
