@@ -85,10 +85,11 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
                 End If
                 item.hint = item.name
             Next
-            WaitForm.Instance("Loading...", Nothing) = False
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            WaitForm.Instance("Loading...", Nothing) = False
         End Try
     End Sub
 
