@@ -144,7 +144,7 @@ Partial Public Class frmMasterPOA
                 loDataTable.Add("icaddress2¥I¥C¥" & ctxtAddress2.Text)
                 loDataTable.Add("icaddress3¥I¥C¥" & ctxtAddress3.Text)
                 loDataTable.Add("iccity¥I¥C¥" & ctxtCity.Text)
-                loDataTable.Add("icstate¥I¥C¥" & leStatename.EditValue.ToString.Trim)
+                loDataTable.Add("icstate¥I¥C¥" & Convert.ToString(leStatename.EditValue).Trim)
                 loDataTable.Add("iccountry¥I¥C¥" & ctxtCountry.Text)
                 loDataTable.Add("icpin¥I¥C¥" & ctxtPinCode.Text)
                 loDataTable.Add("ictelephone¥I¥C¥" & ctxtTeleNumber.Text)
@@ -221,6 +221,8 @@ Partial Public Class frmMasterPOA
             End If
         Catch oExcep As Exception
             CatchOperations(oExcep, Me)
+        Finally
+            WaitForm.Instance("Loading...", Nothing) = False
         End Try
     End Sub
 
