@@ -278,10 +278,10 @@ Public Class frmNSDLPOAModification
             ' (6, 7, 2) as vbYes, vbNo and vbCancel, which is why the comparisons below match.
             str = XtraMessageBox.Show("Do You Want To Save", "ZENSATRO - " + Me.Text, MessageBoxButtons.YesNoCancel)
             If str = vbYes Then
-                ' ddyyyyhhss is day, four-digit year, 12-hour hour and second. Day 07, hour 03,
-                ' second 45 gives "NSDLMod07<yyyy>0345". lcappendext is empty, so there is no
+                ' ddyyyyHHss is day, four-digit year, 24-hour hour and second. Day 07, hour 15,
+                ' second 45 gives "NSDLMod07<yyyy>1545". lcappendext is empty, so there is no
                 ' extension. Append is False, so an existing file with that name is replaced.
-                lcfilename = "\" + "NSDLMod" + Now.ToString("ddyyyyhhss") + lcappendext
+                lcfilename = "\" + "NSDLMod" + Now.ToString("ddyyyyHHss") + lcappendext
                 sw = New StreamWriter(gcLocalOutPutFolder + lcfilename, False, Encoding.Default)
                 ' Pushes the value still in the active cell editor into the row. Without this, the
                 ' last cell typed would not reach the file.
