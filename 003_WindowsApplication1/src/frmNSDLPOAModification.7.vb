@@ -409,10 +409,10 @@ Public Class frmNSDLPOAModification
             frmQuickSearch.mcloption = "BANKMASTER"
             frmQuickSearch.MdiParent = Nothing
             frmQuickSearch.StartPosition = FormStartPosition.Manual
-            ' The dialog is placed at half the form's width and height in screen coordinates. An
-            ' 840×480 form puts it at (420, 240).
-            lnwidth = CInt(Me.Width / 2)
-            lnheight = CInt(Me.Height / 2)
+            ' Manual placement of a form without a parent uses screen coordinates, so the
+            ' position is taken from this form's screen position to centre the dialog on it.
+            lnwidth = Me.PointToScreen(Point.Empty).X + (Me.ClientSize.Width - frmQuickSearch.Width) \ 2
+            lnheight = Me.PointToScreen(Point.Empty).Y + (Me.ClientSize.Height - frmQuickSearch.Height) \ 2
             frmQuickSearch.Location = New Point(lnwidth, lnheight)
             frmQuickSearch.ShowDialog(Me)
             If frmQuickSearch.mcclientcode = "" Then Exit Sub
