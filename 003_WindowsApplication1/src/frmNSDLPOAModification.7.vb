@@ -829,7 +829,7 @@ Public Class frmNSDLPOAModification
         Try
             If mCucat = "" Then Exit Sub
             If grvwnsdlpoadet.FocusedRowHandle < 0 Then Exit Sub
-            If e.PrevFocusedColumn.FieldName = "CHOLDERFLAG" Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing OrElse e.PrevFocusedColumn.FieldName = "CHOLDERFLAG" Then Exit Sub
             If grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CHOLDERFLAG").ToString.Trim = "" Then Exit Sub
             If e.PrevFocusedColumn.FieldName = "CPOATYPE" Then
                 SetRepoGridLookupEdit("repolensdlpoaid")
@@ -901,7 +901,7 @@ Public Class frmNSDLPOAModification
         Try
             If mCucat = "" Then Exit Sub
             If grvwnsdlpoadet.FocusedRowHandle < 0 Then Exit Sub
-            If e.PrevFocusedColumn.FieldName = "CHOLDERFLAG" Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing OrElse e.PrevFocusedColumn.FieldName = "CHOLDERFLAG" Then Exit Sub
             If grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CHOLDERFLAG").ToString.Trim = "" Then Exit Sub
             ' Leaving the POA type column rebuilds the POA ID list for that type. For example,
             ' INDIVIDUAL gives I.
