@@ -851,9 +851,9 @@ Public Class frmNSDLPOAModification
                 End If
                 grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "DCREATIONDATE", Format(Now, "dd/MM/yyyy"))
             Else
-                If grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CADDDELFLAG") <> "" Then
+                If Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CADDDELFLAG")) <> "" Then
                     grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "ADDEL", grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CADDDELFLAG").ToString.Substring(0, 1))
-                ElseIf grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOATYPE") <> "" Then
+                ElseIf Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOATYPE")) <> "" Then
                     grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "POATYPE", grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOATYPE").ToString.Substring(0, 1))
                 End If
             End If
@@ -925,9 +925,9 @@ Public Class frmNSDLPOAModification
                 End If
                 grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "DCREATIONDATE", Format(Now, "dd/MM/yyyy"))
             Else
-                If grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CADDDELFLAG") <> "" Then
+                If Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CADDDELFLAG")) <> "" Then
                     grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "ADDEL", grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CADDDELFLAG").ToString.Substring(0, 1))
-                ElseIf grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOATYPE") <> "" Then
+                ElseIf Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOATYPE")) <> "" Then
                     grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "POATYPE", grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOATYPE").ToString.Substring(0, 1))
                 End If
             End If
