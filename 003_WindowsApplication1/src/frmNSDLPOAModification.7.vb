@@ -383,6 +383,7 @@ Public Class frmNSDLPOAModification
             chkAllowEdit.Enabled = False
             ShowNSDLGridDetails(mnCommonClientnumber)
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             CatchOperations(ex, Me)
         End Try
     End Sub
