@@ -319,6 +319,7 @@ Partial Public Class frmMasterPOA
             If ctxtAddress2.Text.ToString.Trim <> "" Then
                 If ctxtAddress1.Text.ToString.Trim = "" Then
                     XtraMessageBox.Show("Address Line 1 can not be left blank", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                    e.Cancel = True
                     ctxtAddress1.Focus()
                     Exit Sub
                 End If
