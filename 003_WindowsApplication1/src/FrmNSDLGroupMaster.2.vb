@@ -441,6 +441,9 @@ Public Class FrmNSDLGroupMaster
 
         If CallProcedure(pcErrMsg) Then
             CommonAfterOperation(grVwFirmDetails)
+        Else
+            ' CallProcedure has already shown the failure message.
+            Exit Sub
         End If
 
         If Not pcErrMsg.Equals(String.Empty) Then
