@@ -382,7 +382,7 @@ Public Class FrmNSDLGroupMaster
             .ShowDialog(Me)
 
 
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then .Dispose() : Exit Sub
 
         End With
         Dim lnGroupCode As Object
@@ -397,6 +397,7 @@ Public Class FrmNSDLGroupMaster
         End If
 
         RemoveHandler frmNSDLRegionBrow.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        frmNSDLRegionBrow.Dispose()
         frmNSDLRegionBrow = Nothing
     End Sub
 
@@ -433,6 +434,7 @@ Public Class FrmNSDLGroupMaster
         End If
 
         RemoveHandler frmNSDLRegionSearch.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        frmNSDLRegionSearch.Dispose()
         frmNSDLRegionSearch = Nothing
     End Sub
 
