@@ -138,6 +138,7 @@ Partial Public Class frmMenu
                     Beep()
                 End If
             Else
+                ntmcount = 0
                 If Form.ActiveForm Is Nothing Then
                     Exit Sub
                 Else
