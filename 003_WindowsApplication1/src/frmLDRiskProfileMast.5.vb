@@ -322,7 +322,7 @@ Public Class frmLDRiskProfileMast
                 mcriskcode = ""
                 If Not mcUact = "D" Then
                     mcriskcode = ctxtRiskCode.Text.ToString.Trim
-                    mcfirmno = ccboFirmnumber.Text.ToString.Trim
+                    mcfirmno = ccboFirmnumber.Text.ToString.Split(","c)(0).Trim
                 End If
             End If
             refreshForm()
