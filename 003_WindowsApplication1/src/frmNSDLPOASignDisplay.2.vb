@@ -113,32 +113,37 @@ Public Class frmNSDLPOASignDisplay
         grVWNSDLpoaDet.Columns(1).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
         grVWNSDLpoaDet.Columns(1).FieldName = "CPOAID"
 
-        grVWNSDLpoaDet.Columns(2).Caption = "SIGNID"
+        grVWNSDLpoaDet.Columns(2).Caption = "SHORT NAME"
         grVWNSDLpoaDet.Columns(2).Width = 25
         grVWNSDLpoaDet.Columns(2).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
-        grVWNSDLpoaDet.Columns(2).FieldName = "CSIGNATORYID"
+        grVWNSDLpoaDet.Columns(2).FieldName = "CPOASHORTNAME"
 
-
-        grVWNSDLpoaDet.Columns(3).Caption = "SIGNIMP"
-        grVWNSDLpoaDet.Columns(3).Width = 10
+        grVWNSDLpoaDet.Columns(3).Caption = "SIGNID"
+        grVWNSDLpoaDet.Columns(3).Width = 25
         grVWNSDLpoaDet.Columns(3).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
-        grVWNSDLpoaDet.Columns(3).FieldName = "CSIGNIMPORTED"
+        grVWNSDLpoaDet.Columns(3).FieldName = "CSIGNATORYID"
 
-        grVWNSDLpoaDet.Columns(4).Caption = "HOLDER"
+
+        grVWNSDLpoaDet.Columns(4).Caption = "SIGNIMP"
         grVWNSDLpoaDet.Columns(4).Width = 10
         grVWNSDLpoaDet.Columns(4).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
-        grVWNSDLpoaDet.Columns(4).FieldName = "CHOLDERFLAG"
+        grVWNSDLpoaDet.Columns(4).FieldName = "CSIGNIMPORTED"
 
-        grVWNSDLpoaDet.Columns(5).Caption = "ADD/DEL"
+        grVWNSDLpoaDet.Columns(5).Caption = "HOLDER"
         grVWNSDLpoaDet.Columns(5).Width = 10
         grVWNSDLpoaDet.Columns(5).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
-        grVWNSDLpoaDet.Columns(5).FieldName = "CADDDELFLAG"
+        grVWNSDLpoaDet.Columns(5).FieldName = "CHOLDERFLAG"
 
-
-        grVWNSDLpoaDet.Columns(6).Caption = "DACTIVATE"
+        grVWNSDLpoaDet.Columns(6).Caption = "ADD/DEL"
         grVWNSDLpoaDet.Columns(6).Width = 10
         grVWNSDLpoaDet.Columns(6).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
-        grVWNSDLpoaDet.Columns(6).FieldName = "DDEACTIVATIONDATE"
+        grVWNSDLpoaDet.Columns(6).FieldName = "CADDDELFLAG"
+
+
+        grVWNSDLpoaDet.Columns(7).Caption = "DACTIVATE"
+        grVWNSDLpoaDet.Columns(7).Width = 10
+        grVWNSDLpoaDet.Columns(7).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
+        grVWNSDLpoaDet.Columns(7).FieldName = "DDEACTIVATIONDATE"
 
         If grVWNSDLpoaDet.RowCount = 0 Then
             Dim lnCounter As Integer = 0
@@ -161,7 +166,9 @@ Public Class frmNSDLPOASignDisplay
     End Sub
 
     Private Sub grVWNSDLpoaDet_FocusedColumnChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grVWNSDLpoaDet.FocusedColumnChanged
-        mnOldCol = e.PrevFocusedColumn.VisibleIndex
+        If e.PrevFocusedColumn IsNot Nothing Then
+            mnOldCol = e.PrevFocusedColumn.VisibleIndex
+        End If
         mnNewCol = e.FocusedColumn.VisibleIndex
     End Sub
 
