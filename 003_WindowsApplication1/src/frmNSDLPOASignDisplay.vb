@@ -165,7 +165,9 @@ Public Class frmNSDLPOASignDisplay
     ''' These indexes are read by BeforeLeaveRow and RowClick.
     ''' </summary>
     Private Sub grVWNSDLpoaDet_FocusedColumnChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grVWNSDLpoaDet.FocusedColumnChanged
-        Temp_ColVisibleIndex = e.PrevFocusedColumn.VisibleIndex
+        If Not e.PrevFocusedColumn Is Nothing Then
+            Temp_ColVisibleIndex = e.PrevFocusedColumn.VisibleIndex
+        End If
         Temp_BeforeColVisibleIndex = e.FocusedColumn.VisibleIndex
     End Sub
 
@@ -197,7 +199,7 @@ Public Class frmNSDLPOASignDisplay
             If Temp_CurRow >= 0 Then
                 ' A blank Holder cell ends the click without querying.
                 If grVWNSDLpoaDet.GetRowCellValue(Temp_CurRow, "Holder").ToString <> "" Then
-                    streffectfrom = grVWNSDLpoaDet.GetRowCellValue(Temp_CurRow, "Holder")
+                    streffectfrom = grVWNSDLpoaDet.GetRowCellValue(Temp_CurRow, "EffectiveFrom")
                     streffectTill = grVWNSDLpoaDet.GetRowCellValue(Temp_CurRow, "Relationship")
 
                     Strmainsql = ""
@@ -205,7 +207,7 @@ Public Class frmNSDLPOASignDisplay
                     Strmainsql = Strmainsql + " where tbl_ClientNSDLpoaDet.Commonno = " & LngCommonNo & ""
                     Strmainsql = Strmainsql + " and tbl_ClientNSDLpoaDet.holder = '" & Replace(strClientid, "'", "''") & "'"
                     Strmainsql = Strmainsql + " and tbl_ClientNSDLpoaDet.RecordSource ='3' "
-                    Strmainsql = Strmainsql + " and EffectiveFrom = '" & Replace(streffectfrom, "'", "''") & "'"
+                    Strmainsql = Strmainsql + " and convert(char(10),EffectiveFrom,103) = '" & Replace(streffectfrom, "'", "''") & "'"
                     Strmainsql = Strmainsql + " and Relationship = '" & Replace(streffectTill, "'", "''") & "'"
 
                     DDocVwPic = ExecDataTable(Strmainsql, gcon, gCommondatabase, gServerList(0), StrErr, Nothing)
@@ -213,11 +215,15 @@ Public Class frmNSDLPOASignDisplay
                         ' With zero rows the user is told and the handler exits before the row is
                         ' highlighted.
                         If DDocVwPic.Rows.Count > 0 Then
+                            PicNSDLpoasign.DataBindings.Clear()
                             PicNSDLpoasign.DataBindings.Add(New System.Windows.Forms.Binding("Picture", DDocVwPic, "instruction_Signed"))
                         Else
                             Dim dr As DialogResult = XtraMessageBox.Show("Problems on Picture Storage" & vbCrLf & "Call Your Software Team", "Attention " + Me.Text, MessageBoxButtons.OK)
                             Exit Sub
                         End If
+                    Else
+                        Dim dr As DialogResult = XtraMessageBox.Show("Problems on Getting The Data" & vbCrLf & StrErr & vbCrLf & "Call Your Software Team", "Attention " + Me.Text, MessageBoxButtons.OK)
+                        Exit Sub
                     End If
                     ' The focused row turns navy only after a lookup that returned rows.
                     grVWNSDLpoaDet.Appearance.FocusedRow.BackColor = Color.Navy
