@@ -7,7 +7,7 @@ Partial Public Class frmNSDLPOAmaster
     Dim IsExiting As Boolean
     Private mbFormClose As Boolean
     ''' <summary>
-    ''' mcDPID and mcPOAID are set only in Load, from the first row returned; Save and Escape reload
+    ''' mcDPID and mcPOAID are set only in Load, from the first row returned; Escape reloads
     ''' this pair, not the record on screen.
     ''' </summary>
     Dim mcPOAID As String
@@ -78,8 +78,8 @@ Partial Public Class frmNSDLPOAmaster
         ctxtShortname.Text = moDataTable.Rows(0).Item("cpoashortname").ToString.Trim.ToUpper
         ' Keeps the first ten characters of the date's string form, which drops the time part when
         ' the current culture writes the date in ten characters.
-        dactivedate.Text = moDataTable.Rows(0).Item("dactivationdate").ToString.Trim.Substring(0, 10)
-        dDeactivationdate.Text = moDataTable.Rows(0).Item("dclosuredate").ToString.Trim.Substring(0, 10)
+        dactivedate.Text = Strings.Left(moDataTable.Rows(0).Item("dactivationdate").ToString.Trim, 10)
+        dDeactivationdate.Text = Strings.Left(moDataTable.Rows(0).Item("dclosuredate").ToString.Trim, 10)
         nctxtTotalSign.Text = moDataTable.Rows(0).Item("ntotalnoofsign").ToString.Trim
         nctxtMinSign.Text = moDataTable.Rows(0).Item("nminnoofsign").ToString.Trim
         ctxtNatureofPOA.Text = moDataTable.Rows(0).Item("cstatuschangereason").ToString.Trim.ToUpper
@@ -242,7 +242,7 @@ Partial Public Class frmNSDLPOAmaster
                     myOb.enabled = True
                 End If
             Next myOb
-            Call showdetails(mcDPID, mcPOAID)
+            Call showdetails(leDPID.Text, ctxtPOAID.Text)
             moLdcommFunc.LD_EnableChange(Me, False)
             FillDNFillDisplay()
             ' Clearing the code re-enables P and N paging in KeyDown.
@@ -274,11 +274,12 @@ Partial Public Class frmNSDLPOAmaster
                         myOb.enabled = True
                     End If
                 Next myOb
+                ' Runs only when the clear was confirmed, so Escape then ends on the Load
+                ' record, if there was one, with editing turned off and mCucat cleared.
+                If mcDPID <> "" Then showdetails(mcDPID, mcPOAID)
+                moLdcommFunc.LD_EnableChange(Me, False)
+                mCucat = " "
             End If
-            ' Runs whether or not the clear was confirmed, so Escape always ends on the Load
-            ' record with editing turned off; mCucat is left as it was.
-            showdetails(mcDPID, mcPOAID)
-            moLdcommFunc.LD_EnableChange(Me, False)
         End If
         If mCucat <> "I" And mCucat <> "U" Then
             If e.KeyCode = Keys.P Then

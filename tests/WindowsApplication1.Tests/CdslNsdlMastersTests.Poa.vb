@@ -276,8 +276,8 @@ Partial Public Class CdslNsdlMastersTests
             Assert.Contains("ZENSATRO - NSDL POA master: Record Updated Successfully", PoaClick(screen, "Save", "Yes"))
             Assert.Equal(1, PoaRows("select 1 from tblnsdlpoa where cpoaid = 'POA2601' and cpoaname = 'Sharma Finance Ltd POA'").Rows.Count)
 
-            ' After a save the screen shows the POA id it opened on; the user finds this one again to delete it.
-            Assert.Equal("POA0001", PoaMember(screen, "ctxtPOAID").Text)
+            ' After a save the screen shows the POA id saved; the user finds it again to delete it.
+            Assert.Equal("POA2601", PoaMember(screen, "ctxtPOAID").Text)
             PoaClick(screen, "Browse", "POA2601")
             Assert.Contains("ZENSATRO - NSDL POA master: Record Deleted Successfully", PoaClick(screen, "Delete", "Yes"))
             Assert.Equal(1, PoaRows("select 1 from tblnsdlpoa where cpoaid = 'POA0001'").Rows.Count)
