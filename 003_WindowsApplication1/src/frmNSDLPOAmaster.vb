@@ -98,6 +98,7 @@ Public Class frmNSDLPOAmaster
         ' Date.Today becomes text through the current culture, and that text is what is later sent
         ' to the procedure.
         dactivedate.Text = Date.Today
+        dDeactivationdate.Text = String.Empty
         ' The "0" defaults pass the numeric checks in pSave, so a new record saves with 0
         ' signatories unless changed.
         nctxtMinSign.Text = "0"
@@ -119,10 +120,10 @@ Public Class frmNSDLPOAmaster
         cmbStatus.Text = dtNSdlpOA.Rows(0).Item("STATUS").ToString.Trim.ToUpper
         ctxtDescription.Text = dtNSdlpOA.Rows(0).Item("DESCRIPTION").ToString.Trim.ToUpper
         ctxtShortname.Text = dtNSdlpOA.Rows(0).Item("SHORTNAME").ToString.Trim.ToUpper
-        ' Substring(0, 10) keeps the date part of the stored value and throws if the text is
-        ' shorter than 10 characters, for example an empty date.
-        dactivedate.Text = dtNSdlpOA.Rows(0).Item("ActivationDate").ToString.Trim.Substring(0, 10)
-        dDeactivationdate.Text = dtNSdlpOA.Rows(0).Item("DEACTIVATIONDATE").ToString.Trim.Substring(0, 10)
+        ' Strings.Left keeps the first 10 characters, the date part of the stored value, and keeps
+        ' a shorter text, for example an empty date, whole.
+        dactivedate.Text = Strings.Left(dtNSdlpOA.Rows(0).Item("ActivationDate").ToString.Trim, 10)
+        dDeactivationdate.Text = Strings.Left(dtNSdlpOA.Rows(0).Item("DEACTIVATIONDATE").ToString.Trim, 10)
         nctxtTotalSign.Text = dtNSdlpOA.Rows(0).Item("TOTALSIGNATORIES").ToString.Trim
         nctxtMinSign.Text = dtNSdlpOA.Rows(0).Item("MINSIGN").ToString.Trim
         ctxtNatureofPOA.Text = dtNSdlpOA.Rows(0).Item("NATUREOFPOA").ToString.Trim.ToUpper
@@ -285,6 +286,16 @@ Public Class frmNSDLPOAmaster
                     ctxtNatureofPOA.Focus()
                     Exit Sub
                 End If
+                If cmbStatus.Text <> "ACTIVE" And cmbStatus.Text <> "INACTIVE" Then
+                    XtraMessageBox.Show("Please Select Valid Status", "CCMS " & Text, MessageBoxButtons.OK)
+                    cmbStatus.Focus()
+                    Exit Sub
+                End If
+                If cmbPOAIDtype.Text <> "DEMAT ACCOUNT NO" And cmbPOAIDtype.Text <> "CDSL ID" Then
+                    XtraMessageBox.Show("Please Select Valid POA ID Type", "CCMS " & Text, MessageBoxButtons.OK)
+                    cmbPOAIDtype.Focus()
+                    Exit Sub
+                End If
                 If duplicate() = True Then
                     Exit Sub
                 End If
@@ -331,9 +342,11 @@ Public Class frmNSDLPOAmaster
                         End If
                     Next
                 End If
+            Else
+                Exit Sub
             End If
 
-            ' This runs even when the save prompt is answered No. It reloads the first record
+            ' This runs only after a confirmed save. It reloads the first record
             ' found at load time (pcBrowCol as DP ID, pcBrowRow as POA ID), not the record just
             ' saved.
             Call pFill(pcBrowCol, pcBrowRow)
@@ -366,10 +379,14 @@ Public Class frmNSDLPOAmaster
                         Menu.Enabled = True
                     End If
                 Next
+                ' pFill and the disable run on Escape only when the prompt returns OK.
+                Try
+                    Call pFill(pcBrowCol, pcBrowRow)
+                Catch ex As Exception
+                    Call ShowMsgBox(ex, Me)
+                End Try
+                LDcommonFunctionsClass.LD_EnableChange(Me, False)
             End If
-            ' pFill and the disable run on Escape whether the prompt returns OK or Cancel.
-            Call pFill(pcBrowCol, pcBrowRow)
-            LDcommonFunctionsClass.LD_EnableChange(Me, False)
         End If
         ' KeyPreview is set, so the form sees P and N before the focused editor. This mode check
         ' keeps those letters, typed during New or Edit, from moving the record.
@@ -422,8 +439,8 @@ Public Class frmNSDLPOAmaster
                 RaiseEvent Eff()
             ElseIf e.Item.Name = pcOpen Then
                 ' Menu routing differs from the event names: Open raises NSDLPOANew (pEdit),
-                ' Cancel raises NSDLPOACancel (pOpen), Exit raises ef (pDeleteblock), Delete
-                ' raises PrgSave (pExport), close raises NSDLPOAClose (pOpen_Form). Check the
+                ' Cancel raises NSDLPOACancel (pOpen), Exit raises NSDLPOAClose (pOpen_Form), Delete
+                ' raises ef (pDeleteblock), close raises NSDLPOAClose (pOpen_Form). Check the
                 ' handler before changing a branch.
                 RaiseEvent NSDLPOANew()
             ElseIf e.Item.Name = pcSave Then
@@ -431,9 +448,9 @@ Public Class frmNSDLPOAmaster
             ElseIf e.Item.Name = pcCancel Then
                 RaiseEvent NSDLPOACancel()
             ElseIf e.Item.Name = pcExit Then
-                RaiseEvent ef()
+                RaiseEvent NSDLPOAClose()
             ElseIf e.Item.Name = pcDelete Then
-                RaiseEvent PrgSave()
+                RaiseEvent ef()
             ElseIf e.Item.Name = pcclose Then
                 RaiseEvent NSDLPOAClose()
 
