@@ -86,9 +86,9 @@ Partial Public Class frmNachRegistrationEntry
             ddpstartdate.DateTime = Date.Today
             ddpenddate.DateTime = Date.Today
             dModdate.Properties.ReadOnly = True
-            ' Keeps the first 10 characters of today's date string, which assumes the current
-            ' culture writes the date part in exactly 10 characters, such as dd/MM/yyyy.
-            dModdate.Text = Date.Today().ToString.Substring(0, 10)
+            ' Shows only the date part of today's date, written in the current culture's short
+            ' date format, such as dd/MM/yyyy.
+            dModdate.Text = Date.Today().ToShortDateString()
             ctxtUCC.Focus()
             CboStatus.Text = "Active"
             strquery = ""
@@ -138,7 +138,7 @@ Partial Public Class frmNachRegistrationEntry
             End If
             dModdate.Properties.ReadOnly = True
             dModdate.Text = Date.Today
-            dModdate.Text = Date.Today().ToString.Substring(0, 10)
+            dModdate.Text = Date.Today().ToShortDateString()
             moLdcommFunc.LD_ClearControls(Me)
 
             showClientDetails(oform.pcBrowRetString)
@@ -244,7 +244,7 @@ Partial Public Class frmNachRegistrationEntry
                 ctxtRemark.Properties.ReadOnly = False
                 dModdate.Properties.ReadOnly = True
                 dModdate.DateTime = Date.Today
-                dModdate.Text = Date.Today().ToString.Substring(0, 10)
+                dModdate.Text = Date.Today().ToShortDateString()
             End If
 
             If gLoginType = LoginType.Branch Then
