@@ -55,7 +55,6 @@ Partial Public Class frmNachRegistrationEntry
             ' the action code.
             If CallProcedure(lcReturnMsg) = False Then Exit Sub
             ZensatroShowMessage(lcReturnMsg, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
-            If lcCommonBrowse.pcBrowRetString = "" Then Exit Sub
             moLdcommFunc.LD_ClearControls(Me)
             ddpstartdate.DateTime = Now.Date
             ddpenddate.DateTime = Now.Date
@@ -134,6 +133,8 @@ Partial Public Class frmNachRegistrationEntry
                 lcCondition += Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
             End If
             lcdtClientRec = LD_DataTable(lcCondition, gcUserId, gcUserPass, gcDataString(0), lcErrormsg)
+            ' A result not starting with "99" is a failed query, whose error LD_DataTable has shown.
+            If Not lcErrormsg.StartsWith("99") Then Exit Sub
             If lcdtClientRec.Rows.Count = 0 Then
                 Dim lcRegMasMsg As String = "UCC Code does not exist in LD"
                 DevExpress.XtraEditors.XtraMessageBox.Show(lcRegMasMsg, "Invalid UCC Code")
@@ -142,7 +143,6 @@ Partial Public Class frmNachRegistrationEntry
             End If
             If CallProcedure(lcReturnMsg) = False Then Exit Sub
             ZensatroShowMessage(lcReturnMsg, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
-            If lcCommonBrowse.pcBrowRetString = "" Then Exit Sub
             moLdcommFunc.LD_ClearControls(Me)
             showClientDetails(mncomclnumber)
         Catch ex As Exception
