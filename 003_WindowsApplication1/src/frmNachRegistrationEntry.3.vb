@@ -34,8 +34,8 @@ Partial Public Class frmNachRegistrationEntry
             ddpstartdate.DateTime = Date.Today
             ddpenddate.DateTime = Date.Today
             dModdate.Properties.ReadOnly = True
-            ' Keeps only the first ten characters of the culture-formatted date.
-            dModdate.Text = DateTime.Today.ToString().Substring(0, 10)
+            ' Uses the culture's short date format, without the time part.
+            dModdate.Text = DateTime.Today.ToShortDateString()
             Me.ctxtUCC.Focus()
             Me.CboStatus.Text = "1 - Active"
 
