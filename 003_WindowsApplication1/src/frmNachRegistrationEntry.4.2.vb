@@ -106,9 +106,8 @@ Partial Public Class frmNachRegistrationEntry
             Me.ddpstartdate.Properties.ReadOnly = True
             Me.dModdate.Properties.ReadOnly = True
             Me.dModdate.DateTime = System.DateTime.Today
-            ' This keeps the first 10 characters of the current-culture string. It is the date
-            ' part only when the short date is 10 characters wide, as in dd/MM/yyyy.
-            Me.dModdate.Text = System.DateTime.Today.ToString.Substring(0, 10)
+            ' This shows the current-culture short date, without any time part.
+            Me.dModdate.Text = System.DateTime.Today.ToShortDateString
 
             Me.ctxtNoOfinstallments.Properties.ReadOnly = True
             Me.chkUntilcancel.Properties.ReadOnly = True
@@ -207,7 +206,7 @@ Partial Public Class frmNachRegistrationEntry
             ' Only F2 opens the search, and other keys pass through unchanged.
             If e.KeyCode = Keys.F2 Then
 
-                Dim loCommonSearch As New frmCommonSearch
+                Dim loCommonSearch As frmCommonSearch = loSearch
                 lcSearchSQL = ""
                 lcSearchSQL = ""
                 lcSearchSQL += " select TBLLDCLDETAILS.cterminalid as ""Terminal ID"",tblclmast.cclientname as ""Client Name"""
@@ -252,6 +251,8 @@ Partial Public Class frmNachRegistrationEntry
             End If
         Catch ex As Exception
             CatchOperations(ex, Nothing)
+        Finally
+            loSearch.Dispose()
         End Try
 
     End Sub
@@ -324,7 +325,7 @@ Partial Public Class frmNachRegistrationEntry
                 Me.leBankActype.Text = loDt.Rows(0).Item("NBANKACCOUNTTYPE").ToString()
                 Me.ctxtMicrcode.Text = loDt.Rows(0).Item("CBANKMICRCODE").ToString()
                 Me.ctxtIFSCcode.Text = loDt.Rows(0).Item("CIFSCCODE").ToString()
-                Me.ctxtRTGSName.Text = loDt.Rows(0).Item("CCHEQUEPRINTNAME").ToString()
+                Me.ctxtRTGSName.Text = loDt.Rows(0).Item("CRTGSNAME").ToString()
 
                 Me.ctxtUtilityCode.Text = "<NACH_UTILITY_CODE>"
                 Me.ctxtrefno2.Text = "Product I"
