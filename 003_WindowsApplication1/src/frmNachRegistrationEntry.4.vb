@@ -239,10 +239,10 @@ Partial Public Class frmNachRegistrationEntry
                 strValue.Add("pcUtilitycode" & strPipe & ctxtUtilityCode.Text.Trim)
                 strValue.Add("pcSpornserbankcode" & strPipe & ctxtSponserBankCode.Text.Trim)
                 strValue.Add("pcAmount" & strPipe & ctxtAmount.Text.Trim)
-                ' Substring(0, 10) needs at least ten characters of date text. A blank date edit
-                ' throws here, and the outer handler catches it.
-                strValue.Add("pcStartDate" & strPipe & ddpstartdate.Text.ToString.Substring(0, 10))
-                strValue.Add("pcEndDate" & strPipe & ddpenddate.Text.ToString.Substring(0, 10))
+                ' At most the first ten characters of the date text are sent; shorter or blank
+                ' date text is sent as it is.
+                strValue.Add("pcStartDate" & strPipe & Microsoft.VisualBasic.Left(ddpstartdate.Text.ToString, 10))
+                strValue.Add("pcEndDate" & strPipe & Microsoft.VisualBasic.Left(ddpenddate.Text.ToString, 10))
                 strValue.Add("pcFrequency" & strPipe & leFrequency.EditValue)
                 strValue.Add("pcDebitType" & strPipe & leDebitType.EditValue)
                 strValue.Add("pcReferanceno1" & strPipe & ctxtrefno1.Text)
