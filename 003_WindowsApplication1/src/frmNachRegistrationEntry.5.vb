@@ -54,11 +54,10 @@ Partial Public Class frmNachRegistrationEntry
                 ctxtUtilityCode.Text = dt.Rows(0)("UTILITYCODE").ToString()
                 ctxtSponserBankCode.Text = dt.Rows(0)("SPONSERBANKCODE").ToString()
                 ctxtAmount.Text = dt.Rows(0)("AMOUNT").ToString()
-                ' STARTDATE and ENDDATE are assigned without a DBNull check. A null value throws
-                ' here and jumps to HandleError, so every field from this one on keeps its
-                ' previous value.
-                ddpstartdate.DateTime = dt.Rows(0)("STARTDATE")
-                ddpenddate.DateTime = dt.Rows(0)("ENDDATE")
+                ' STARTDATE and ENDDATE are assigned only when not null. A null value clears the
+                ' date box.
+                If Not IsDBNull(dt.Rows(0)("STARTDATE")) Then ddpstartdate.DateTime = dt.Rows(0)("STARTDATE") Else ddpstartdate.EditValue = Nothing
+                If Not IsDBNull(dt.Rows(0)("ENDDATE")) Then ddpenddate.DateTime = dt.Rows(0)("ENDDATE") Else ddpenddate.EditValue = Nothing
                 ' FREQUENCY is assigned as the raw column value, unlike the other lookups, which
                 ' are given strings.
                 leFrequency.EditValue = dt.Rows(0)("FREQUENCY")
