@@ -124,9 +124,8 @@ Partial Public Class frmNachRegistrationEntry
             dModdate.Properties.ReadOnly = True
 
             dModdate.DateTime = Date.Today
-            ' Keeps the first 10 characters of the current-culture date text; a shorter form would
-            ' throw and reach the handler below.
-            dModdate.Text = Date.Today.ToString.Substring(0, 10)
+            ' Uses the current-culture short date text.
+            dModdate.Text = Date.Today.ToShortDateString()
 
             ctxtNoOfinstallments.Properties.ReadOnly = True
             chkUntilcancel.Properties.ReadOnly = True
@@ -193,7 +192,7 @@ Partial Public Class frmNachRegistrationEntry
             ' Only F2 opens the search; other keys pass through.
             If e.KeyCode = Keys.F2 Then
 
-                Dim mSearchForm As New frmCommonSearch
+                Using mSearchForm As New frmCommonSearch
                 Dim mDataSetResult As String()
                 Dim mVari As String
 
@@ -234,9 +233,12 @@ Partial Public Class frmNachRegistrationEntry
 
 
                 End With
+                End Using
             End If
         Catch ex As Exception
             G_ErrorHandle(ex, Nothing)
+        Finally
+            AmcSearchForm.Dispose()
         End Try
     End Sub
 
