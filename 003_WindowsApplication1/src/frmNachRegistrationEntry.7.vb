@@ -44,7 +44,7 @@ Partial Public Class frmNachRegistrationEntry
 
             dtdtl = BSEDB.getDataTable(strSQL, getconstr1, ComboExch, ExchangeSegments(0), errMsg, Segment)
             If dtdtl.Rows.Count > 0 Then
-                ctxtApplicantName.Text = dtdtl.Rows(0)("CLIENT_NAME").ToString()
+                ctxtApplicantName.Text = dtdtl.Rows(0)("APPLICANT_NAME").ToString()
                 ctxtClientName.Text = dtdtl.Rows(0)("CLIENT_NAME").ToString()
                 ctxtemailid.Text = dtdtl.Rows(0)("EMAIL_ADDRESS").ToString()
                 ctxtphoneno.Text = dtdtl.Rows(0)("TEL_NO").ToString()
@@ -82,7 +82,7 @@ Partial Public Class frmNachRegistrationEntry
     Private Sub chkUntilcancel_CheckStateChanged(sender As Object, e As EventArgs) Handles chkUntilcancel.CheckStateChanged
         Try
             If chkUntilcancel.Checked = True Then
-                ddpenddate.DateTime = Convert.ToDateTime("12/31/2099")
+                ddpenddate.DateTime = New DateTime(2099, 12, 31)
                 ctxtNoOfinstallments.Enabled = False
             Else
                 If String.IsNullOrWhiteSpace(ctxtNoOfinstallments.Text) = False Then
@@ -91,6 +91,7 @@ Partial Public Class frmNachRegistrationEntry
                 ctxtNoOfinstallments.Enabled = True
             End If
         Catch ex As Exception
+            Call ExceptionLogWriter(ex, Me)
         End Try
 
     End Sub
