@@ -134,9 +134,9 @@ Partial Public Class frmNameChangedDetails
                 Else
                     Help.ShowHelp(Me, Application.StartupPath & "\CCM_Help.chm", HelpNavigator.TopicId, "16020")
                 End If
-            ElseIf e.KeyCode = Keys.P Then
+            ElseIf e.KeyCode = Keys.P AndAlso Not ctxtClientcode.ContainsFocus Then
                 DNFillDisplay.Buttons.DoClick(DNFillDisplay.Buttons.Prev)
-            ElseIf e.KeyCode = Keys.N Then
+            ElseIf e.KeyCode = Keys.N AndAlso Not ctxtClientcode.ContainsFocus Then
                 DNFillDisplay.Buttons.DoClick(DNFillDisplay.Buttons.Next)
             End If
         Catch ex As Exception
@@ -153,9 +153,9 @@ Partial Public Class frmNameChangedDetails
             strMode = ""
             Call LD_EnableChange(Me, False)
             For Each Item As Object In Me.brMainMenu.Items
-                ' Toolbar items are matched by Caption, not Name. Load copies the same caption
+                ' Toolbar items are matched by Name. Load copies the caption
                 ' into Tag.
-                If Item.Caption = "bBN_Edit" Then
+                If Item.Name = "bBN_Edit" Then
                     Item.Enabled = False
                 Else
                     Item.Enabled = True
