@@ -38,7 +38,7 @@ Partial Public Class frmNameChangedDetails
     Private Sub createfile()
         Try
             Dim sInword As String = ""
-            strShowDate = Format(Now(), "dd/MM/yyyy") & "_"
+            strShowDate = Format(Now(), "dd-MM-yyyy") & "_"
             ' For ClientRefNo 1523 this gives "1523_<today>_", so a second save on the same day
             ' for the same client targets the same file.
             strFileName = ClientRefNo & "_" & strShowDate
