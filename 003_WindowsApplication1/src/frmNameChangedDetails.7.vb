@@ -87,7 +87,7 @@ Partial Public Class frmNameChangedDetails : Inherits DevExpress.XtraEditors.Xtr
                 Dim lcMessage As String
                 With poConfParams
                     .Add(ResolveResString(1891)) 'pcType
-                    .Add(ResolveResString(1920792)) 'pcPartyID
+                    .Add(ResolveResString(1920792) & pnParty_ID) 'pcPartyID
                     .Add(ResolveResString(752147) & pcName) 'pcName
                     .Add(ResolveResString(1256717) & pnClient_Bank_Acc_Id) 'pnClient_Bank_Acc_Id
                     .Add(ResolveResString(1919689) & pcExchange_Cd) 'pcExchange_Cd
@@ -98,8 +98,8 @@ Partial Public Class frmNameChangedDetails : Inherits DevExpress.XtraEditors.Xtr
                 ' The result string starts with a two-character status code, and the message text
                 ' follows it. Both branches show that text, but only the success code goes on.
                 lcParams = SetConfParams(ResolveResString(1919788), poConfParams, gcMenuID, gdtWorkDate, gcCompanyCodes(0), 1)
-                ' A result shorter than two characters throws here. The empty Catch below then
-                ' ends the handler with no message.
+                ' A result shorter than two characters throws here. The Catch below then shows
+                ' the error.
                 If lcParams.Substring(0, 2) <> ResolveResString(2104) Then
                     Dim loAns1 As System.Windows.Forms.DialogResult
                     loAns1 = XtraMessageBox.Show(lcParams.Substring(2), ResolveResString(1127371) & Me.Text, MessageBoxButtons.OK)
@@ -150,6 +150,7 @@ Partial Public Class frmNameChangedDetails : Inherits DevExpress.XtraEditors.Xtr
                 End If
             End If
         Catch ex As Exception
+            CCMShowErrorMessage(ex, Me)
         End Try
     End Sub
 
@@ -212,7 +213,7 @@ Partial Public Class frmNameChangedDetails : Inherits DevExpress.XtraEditors.Xtr
             ' F2 look-ups do nothing until a party is loaded.
             If pnParty_ID = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
-                Dim lfrmserach As New frmCommonSearch
+                Using lfrmserach As New frmCommonSearch
                 Dim ArResults() As String
                 ' Each reason-code handler asks getnamechangedetails with its own type: 7 here, 9
                 ' and 8 in the handlers below.
@@ -246,6 +247,7 @@ Partial Public Class frmNameChangedDetails : Inherits DevExpress.XtraEditors.Xtr
                     ' the event.
                     sender.text = ArResults(0)
                 End With
+                End Using
             End If
         Catch ex As Exception
             CCMShowErrorMessage(ex, Me)
@@ -260,7 +262,7 @@ Partial Public Class frmNameChangedDetails : Inherits DevExpress.XtraEditors.Xtr
         Try
             If pnParty_ID = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
-                Dim lfrmserach As New frmCommonSearch
+                Using lfrmserach As New frmCommonSearch
                 Dim ArResults() As String
                 Dim lcqry As String = pobjclsModify.getnamechangedetails(gcLoginId, 9, ResolveResString(5403), gcOperationID)
                 Dim inputArr() As String
@@ -284,6 +286,7 @@ Partial Public Class frmNameChangedDetails : Inherits DevExpress.XtraEditors.Xtr
                     ArResults = Split(lfrmserach.pcSearchRetString, ResolveResString(5304))
                     sender.text = ArResults(0)
                 End With
+                End Using
             End If
         Catch ex As Exception
             CCMShowErrorMessage(ex, Me)
@@ -300,7 +303,7 @@ Partial Public Class frmNameChangedDetails : Inherits DevExpress.XtraEditors.Xtr
         Try
             If pnParty_ID = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
-                Dim lfrmserach As New frmCommonSearch
+                Using lfrmserach As New frmCommonSearch
                 Dim ArResults() As String
                 Dim lcqry As String = pobjclsModify.getnamechangedetails(gcLoginId, 8, ResolveResString(5403), gcOperationID)
                 Dim inputArr() As String
@@ -324,6 +327,7 @@ Partial Public Class frmNameChangedDetails : Inherits DevExpress.XtraEditors.Xtr
                     ArResults = Split(lfrmserach.pcSearchRetString, ResolveResString(5304))
                     sender.Text = ArResults(0)
                 End With
+                End Using
             End If
         Catch ex As Exception
             CCMShowErrorMessage(ex, Me)
