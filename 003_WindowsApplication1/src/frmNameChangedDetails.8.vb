@@ -40,15 +40,15 @@ Partial Public Class frmNameChangedDetails
                     ctxtcdslMiddlenamenew.Text = ctxtldmiddlenamenew.Text
                 Case 4, 5 ' nsdl
                     ' The NSDL field holds the whole name in one box, so the parts are joined with
-                    ' spaces. An empty middle name still leaves a trailing space.
-                    ctxtnsdlnewfirstname.Text = ctxtldfirstnewname.Text & " " & ctxtldmiddlenamenew.Text
+                    ' spaces. An empty middle name still leaves two spaces between first and last.
+                    ctxtnsdlnewfirstname.Text = ctxtldfirstnewname.Text & " " & ctxtldmiddlenamenew.Text & " " & ctxtldlastnamenew.Text
                 Case 6, 7 ' karvy
                     ctxtcdslMiddlenamenew.Text = ctxtldmiddlenamenew.Text
-                    ctxtnsdlnewfirstname.Text = ctxtldfirstnewname.Text & " " & ctxtldmiddlenamenew.Text
+                    ctxtnsdlnewfirstname.Text = ctxtldfirstnewname.Text & " " & ctxtldmiddlenamenew.Text & " " & ctxtldlastnamenew.Text
             End Select
 
             ctxtfhmnameaspannew.Text = ctxtldmiddlenamenew.Text
-            ctxtldnameasperPANnew.Text = ctxtldfirstnewname.Text & " " & ctxtldmiddlenamenew.Text
+            ctxtldnameasperPANnew.Text = ctxtldfirstnewname.Text & " " & ctxtldmiddlenamenew.Text & " " & ctxtldlastnamenew.Text
 
         End If
     End Sub
