@@ -130,12 +130,13 @@ Partial Public Class frmNomineeDetails
 #Region "Lookup for Reason Code of Nom related details"
 
     Private Sub ctxtReasoncode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtcdslnmguarReasoncode.KeyDown, ctxtcdslnomReasoncode.KeyDown, ctxtcdsl3rdnmguarReasoncode.KeyDown, ctxtcdsl3rdnomReasoncode.KeyDown, ctxtcdsl2ndnomReasoncode.KeyDown, ctxtcdsl2ndnmguarReasoncode.KeyDown
-        Dim frm As New frmCommonSearch
+        Dim frm As frmCommonSearch = Nothing
 
         Try
             ' F2 does nothing until pcOfficeCode is set.
             If pcOfficeCode = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
+                frm = New frmCommonSearch
                 ' pcSearchName tells the shared search dialog which list to show. It is cleared
                 ' afterwards so later searches do not inherit it.
                 pcSearchName = "ReasonCode"
@@ -150,6 +151,8 @@ Partial Public Class frmNomineeDetails
             End If
         Catch ex As Exception
             errorlog(ex, Nothing)
+        Finally
+            If frm IsNot Nothing Then frm.Dispose()
         End Try
     End Sub
 #End Region
