@@ -63,19 +63,20 @@ Partial Public Class frmNomineeDetails
         If ctxtldnomineename.Text.ToString.Trim = "" Then
         Else
             Dim test As String = ctxtldnomineename.Text.Trim
-            ' The count comes from the collapsed text, but lclnewArr below comes from the raw
-            ' trimmed text. The indexes line up only when words are separated by single spaces.
+            ' The count is taken again from lclnewArr below, which drops empty entries, so the
+            ' indexes line up however many spaces separate the words.
             Dim lclnvnclntN As Integer = calcnvclntn(ctxtldnomineename.Text.Trim)
             Dim lclnewArr() As String
             Dim delimiter As Char = " "
-            lclnewArr = test.Split(delimiter)
+            lclnewArr = test.Split(New Char() {delimiter}, StringSplitOptions.RemoveEmptyEntries)
+            lclnvnclntN = UBound(lclnewArr)
 
             ' Values 2, 3, 6 and 7 fill the split name fields. Values 4, 5, 6 and 7 fill the
             ' single nsdl name field. Any other value copies nothing.
             Select Case nvacctctr
                 Case 2, 3
-                    ' Counts 0 to 4 cover one to five words. With six or more words no branch
-                    ' matches, and the three split fields keep their earlier values. Five words "A
+                    ' Counts 0 to 3 cover one to four words, and count 4 or more covers five words
+                    ' or more, joining every inner word into the middle. Five words "A
                     ' B C D E" give first A, middle "B C D" and last E. Four words "A B C D" give
                     ' first A, middle "B C" and last D.
                     If lclnvnclntN = 0 Then
@@ -95,10 +96,10 @@ Partial Public Class frmNomineeDetails
                         ctxtcdslnomineefirstname.Text = lclnewArr(0)
                         ctxtcdslnomineemiddlename.Text = String.Join(" ", lclnewArr(1), lclnewArr(2))
                         ctxtcdslnomineelastname.Text = lclnewArr(3)
-                    ElseIf lclnvnclntN = 4 Then
+                    ElseIf lclnvnclntN >= 4 Then
                         ctxtcdslnomineefirstname.Text = lclnewArr(0)
-                        ctxtcdslnomineemiddlename.Text = String.Join(" ", lclnewArr(1), lclnewArr(2), lclnewArr(3))
-                        ctxtcdslnomineelastname.Text = lclnewArr(4)
+                        ctxtcdslnomineemiddlename.Text = String.Join(" ", lclnewArr, 1, lclnvnclntN - 1)
+                        ctxtcdslnomineelastname.Text = lclnewArr(lclnvnclntN)
                     End If
 
                 Case 4, 5
@@ -122,10 +123,10 @@ Partial Public Class frmNomineeDetails
                         ctxtcdslnomineefirstname.Text = lclnewArr(0)
                         ctxtcdslnomineemiddlename.Text = String.Join(" ", lclnewArr(1), lclnewArr(2))
                         ctxtcdslnomineelastname.Text = lclnewArr(3)
-                    ElseIf lclnvnclntN = 4 Then
+                    ElseIf lclnvnclntN >= 4 Then
                         ctxtcdslnomineefirstname.Text = lclnewArr(0)
-                        ctxtcdslnomineemiddlename.Text = String.Join(" ", lclnewArr(1), lclnewArr(2), lclnewArr(3))
-                        ctxtcdslnomineelastname.Text = lclnewArr(4)
+                        ctxtcdslnomineemiddlename.Text = String.Join(" ", lclnewArr, 1, lclnvnclntN - 1)
+                        ctxtcdslnomineelastname.Text = lclnewArr(lclnvnclntN)
                     End If
                     ctxtnsdlnomineename.Text = ctxtldnomineename.Text
             End Select
@@ -175,6 +176,9 @@ Partial Public Class frmNomineeDetails
             Select Case nvacctctr
                 Case 3, 6, 7
                     ctxtcdslnomineepan.Text = ctxtldnomineepan.Text
+                    If nvacctctr <> 3 Then
+                        ctxtnsdl1stnompan.Text = ctxtldnomineepan.Text
+                    End If
                     ' EditValue must hold a value here, because ToString on Nothing throws.
                     ' "PanCard" is compared without regard to case under Option Compare Text.
                     If leldnomidproof.EditValue.ToString = "PanCard" Then
@@ -264,9 +268,12 @@ Partial Public Class frmNomineeDetails
     End Sub
     Private Sub ctxtldnomineemobile_Validated(sender As Object, e As EventArgs) Handles ctxtldnomineemobile.Validated, ctxtldnomineemobile.EditValueChanged
         Select Case nvacctctr
-            ' For 6 and 7 only the cdsl phone is filled. The nsdl number is filled only for 5.
+            ' For 6 and 7 both phones are filled. The nsdl number alone is filled for 5.
             Case 3, 6, 7
                 ctxtcdslnomineePhone.Text = ctxtldnomineemobile.Text
+                If nvacctctr <> 3 Then
+                    ctxtnsdl1stnomntelno.Text = ctxtldnomineemobile.Text
+                End If
             Case 5
                 ctxtnsdl1stnomntelno.Text = ctxtldnomineemobile.Text
         End Select
@@ -278,7 +285,9 @@ Partial Public Class frmNomineeDetails
         Dim lclnvnclntN As Integer = calcnvclntn(ctxtldguardianname.Text.Trim)
         Dim lclnewArr() As String
         Dim delimiter As Char = " "
-        lclnewArr = test.Split(delimiter)
+        lclnewArr = test.Split(New Char() {delimiter}, StringSplitOptions.RemoveEmptyEntries)
+        If lclnewArr.Length = 0 Then lclnewArr = New String() {""}
+        lclnvnclntN = UBound(lclnewArr)
 
         Select Case nvacctctr
             Case 2, 3
@@ -300,10 +309,10 @@ Partial Public Class frmNomineeDetails
                     ctxtcdslnmguardianfirstname.Text = lclnewArr(0)
                     ctxtcdslnmguardianmiddlename.Text = String.Join(" ", lclnewArr(1), lclnewArr(2))
                     ctxtcdslnmguardianlastname.Text = lclnewArr(3)
-                ElseIf lclnvnclntN = 4 Then
+                ElseIf lclnvnclntN >= 4 Then
                     ctxtcdslnmguardianfirstname.Text = lclnewArr(0)
-                    ctxtcdslnmguardianmiddlename.Text = String.Join(" ", lclnewArr(1), lclnewArr(2), lclnewArr(3))
-                    ctxtcdslnmguardianlastname.Text = lclnewArr(4)
+                    ctxtcdslnmguardianmiddlename.Text = String.Join(" ", lclnewArr, 1, lclnvnclntN - 1)
+                    ctxtcdslnmguardianlastname.Text = lclnewArr(lclnvnclntN)
                 End If
 
             Case 4, 5
@@ -328,10 +337,10 @@ Partial Public Class frmNomineeDetails
                     ctxtcdslnmguardianfirstname.Text = lclnewArr(0)
                     ctxtcdslnmguardianmiddlename.Text = String.Join(" ", lclnewArr(1), lclnewArr(2))
                     ctxtcdslnmguardianlastname.Text = lclnewArr(3)
-                ElseIf lclnvnclntN = 4 Then
+                ElseIf lclnvnclntN >= 4 Then
                     ctxtcdslnmguardianfirstname.Text = lclnewArr(0)
-                    ctxtcdslnmguardianmiddlename.Text = String.Join(" ", lclnewArr(1), lclnewArr(2), lclnewArr(3))
-                    ctxtcdslnmguardianlastname.Text = lclnewArr(4)
+                    ctxtcdslnmguardianmiddlename.Text = String.Join(" ", lclnewArr, 1, lclnvnclntN - 1)
+                    ctxtcdslnmguardianlastname.Text = lclnewArr(lclnvnclntN)
                 End If
                 ctxtnsdlnmguardianname.Text = ctxtldguardianname.Text
         End Select
