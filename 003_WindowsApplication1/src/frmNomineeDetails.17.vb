@@ -262,6 +262,7 @@ Partial Public Class frmNomineeDetails
                 ' fail. Characters are not checked to be digits.
                 If Not sender.Text.Trim.ToString.Length = 6 Then
                     XtraMessageBox.Show("Pin Code Must Be Of 6 Digits For " & pinfield, "Invalid Pin Code")
+                    e.Cancel = True
                     sender.focus()
                     Exit Sub
                 End If
