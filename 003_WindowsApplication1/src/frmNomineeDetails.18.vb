@@ -49,6 +49,7 @@ Partial Public Class frmNomineeDetails
             ' this length check.
             If ((sender.Text.Trim.Length < 10) Or (sender.Text.Trim.Length > 12)) And (CommonReportFunctions.UserDetails(16) <> "MS") Then
                 Dim res = XtraMessageBox.Show("Kindly Enter Valid Mobile No..OR ", "Nominee Details Retrieve", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                e.Cancel = True
                 sender.Focus()
                 Exit Sub
             Else
@@ -58,6 +59,7 @@ Partial Public Class frmNomineeDetails
                     Dim f_public As New LDcommonFunctions
                     If sender.text <> "" Then
                         If f_public.LD_MobileCheck(sender.Text) = False Then
+                            e.Cancel = True
                             sender.focus()
                             f_public = Nothing
                             Exit Sub
@@ -103,7 +105,10 @@ Partial Public Class frmNomineeDetails
  Private Sub ctxtldshguarmobile_Validating(sender As Object, e As CancelEventArgs) Handles ctxtldguardianmobile.Validating, ctxtldshguarmobile.Validating, ctxtldthguarmobile.Validating
         If vApplyLock = "" Then Exit Sub
         ' A field holding only spaces is treated as empty and skips all checks.
-        If sender.text.Trim = "" Then Exit Sub
+        If sender.text.Trim = "" Then
+            sender.Properties.AccessibleDescription = ""
+            Exit Sub
+        End If
         Dim sSQL As String
 
         sSQL = vbNullString
@@ -133,8 +138,10 @@ Partial Public Class frmNomineeDetails
                 sender.Focus()
                 Exit Sub
             Else
-                sender.Properties.AccessibleDescription = sender.Text
-                sender.Text = CommonReportFunctions.MaskData("MOBILE", sender.Properties.AccessibleDescription)
+                If sender.Text.IndexOf("*") < 0 Then
+                    sender.Properties.AccessibleDescription = sender.Text
+                    sender.Text = CommonReportFunctions.MaskData("MOBILE", sender.Properties.AccessibleDescription)
+                End If
 
             End If
         End If
