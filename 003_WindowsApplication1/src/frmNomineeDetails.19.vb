@@ -67,8 +67,7 @@ Partial Public Class frmNomineeDetails
     Private Sub ctxtldguardiancountry_Validating(sender As Object, e As CancelEventArgs) Handles ctxtldguardiancountry.Validating
         If strNommode = "" Then Exit Sub
         If sender.Text = "" Then Exit Sub
-        ' Reloads the state list, which is keyed on ctxtldnomineecountry's text rather than this
-        ' field.
+        ' Reloads the state list, which is keyed on this field's text.
         leldguardianstate_HandleCreated(sender, e)
         If sender.Text.Trim = "INDIA" Then
             If leldguardianstate.Text.ToString.Trim = "" Then
@@ -90,7 +89,7 @@ Partial Public Class frmNomineeDetails
             ' on every call.
             clstxt.Properties.DataSource = Nothing
             If clstxt.Properties.DataSource Is Nothing Then
-                clslkp = clsMasterLookup.getStateLookup(gintCompanyId, 3, ctxtldnomineecountry.Text, gstrDatabase)
+                clslkp = clsMasterLookup.getStateLookup(gintCompanyId, 3, ctxtldguardiancountry.Text, gstrDatabase)
                 Dim clsdt = getDataTableNet(clslkp, gstrDatabase)
                 clstxt.Properties.DataSource = clsdt.DefaultView
                 clstxt.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
