@@ -80,7 +80,7 @@ Inherits DevExpress.XtraEditors.XtraForm
                 ctxtcdsl3rdnomcity.Text = PermanentCity
                 ctxtcdsl3rdnompin.Text = PermanentPin
                 lecdsl3rdnomcountry.Text = PermanentCountry
-                ctxtcdsl3rdnomstate.Text = PermanentState
+                ctxtcdsl3rdnomstate.EditValue = PermanentState
                 ctxtcdsl3rdnomstate.Text = PermanentState
             Else
                 ctxtcdsl3rdnomaddress1.Text = ""
@@ -329,6 +329,7 @@ Inherits DevExpress.XtraEditors.XtraForm
                     leldthnomstate.EditValue = CorrespondenceState
                     leldthnomstate.Text = CorrespondenceState
                     ctxtldthnomcity.Text = CorrespondenceCity.Trim
+                    ctxtldthnompin.Text = CorrespondencePin
                 Else
                     chkld3nmsameascorresp.CheckState = CheckState.Unchecked
                     ctxtldthnomadd1.Text = PermanentAddress1
@@ -339,6 +340,7 @@ Inherits DevExpress.XtraEditors.XtraForm
                     leldthnomstate.EditValue = PermanentState
                     leldthnomstate.Text = PermanentState
                     ctxtldthnomcity.Text = PermanentCity.Trim
+                    ctxtldthnompin.Text = PermanentPin
                 End If
             Else
                 ctxtldthnomadd1.Text = ""
