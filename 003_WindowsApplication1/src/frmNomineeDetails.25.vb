@@ -136,19 +136,37 @@ Partial Public Class frmNomineeDetails
         End Try
 
     End Function
-    Private Sub ctxtcdslnmguardianpincode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxtcdslnmguardianpin.Validating, ctxtcdslnomineepin.Validating, ctxtcdsl2ndnmguarpin.Validating, ctxtcdsl3rdnompin.Validating, ctxtcdsl3rdnmguarpin.Validating
+    Private Sub ctxtcdslnmguardianpincode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxtcdslnmguardianpin.Validating, ctxtcdslnomineepin.Validating, ctxtcdsl2ndnompin.Validating, ctxtcdsl2ndnmguarpin.Validating, ctxtcdsl3rdnompin.Validating, ctxtcdsl3rdnmguarpin.Validating
         Try
             ' An empty pin skips the lookup. e.Cancel is never set, so focus always leaves the
             ' box.
             If sender.Text = "" Then
                 Return
             End If
-            checkcdslstatecitypin(sender.Text, sender.Name)
+            checkcdslstatecitypin(sender.Text, cdslCountryNameForPin(sender.Name))
 
         Catch ex As Exception
             HandleException(ex, Nothing)
         End Try
     End Sub
+    Private Function cdslCountryNameForPin(ByVal lcPinName As String) As String
+        Select Case lcPinName
+            Case "ctxtcdslnomineepin"
+                Return "lecdslnomineecountry"
+            Case "ctxtcdslnmguardianpin"
+                Return "lecdslnmguardiancountry"
+            Case "ctxtcdsl2ndnompin"
+                Return "lecdsl2ndnomcountry"
+            Case "ctxtcdsl2ndnmguarpin"
+                Return "lecdsl2ndnmguarcountry"
+            Case "ctxtcdsl3rdnompin"
+                Return "lecdsl3rdnomcountry"
+            Case "ctxtcdsl3rdnmguarpin"
+                Return "lecdsl3rdnmguarcountry"
+            Case Else
+                Return lcPinName
+        End Select
+    End Function
     Private Sub ctxtcdslnmguardianpin_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtcdslnmguardianpin.KeyDown, ctxtcdslnomineepin.KeyDown, ctxtcdsl2ndnompin.KeyDown, ctxtcdsl2ndnmguarpin.KeyDown, ctxtcdsl3rdnompin.KeyDown, ctxtcdsl3rdnmguarpin.KeyDown
         Try
             If e.KeyCode = Keys.F2 Then
@@ -172,7 +190,7 @@ Partial Public Class frmNomineeDetails
         Dim lcStateCode As String = ""
         Dim lcStateForSearch As String = ""
         Dim lcCityForSearch As String = ""
-        Dim lcControlName As String = locontrol.Name
+        Dim lcControlName As String = cdslCountryNameForPin(locontrol.Name)
 
         Try
             Dim retval As New frmCommonSearch
@@ -181,7 +199,7 @@ Partial Public Class frmNomineeDetails
                 If pcHelpReturn = "" Then
                     Exit Function
                 End If
-                Dim retval1 As New frmCommonSearch
+                Dim retval1 As frmCommonSearch = retval
 
                 ' A blank box passes an empty search value to getCDSLStatepin.
                 If Trim(locontrol.Text) <> "" Then
@@ -245,6 +263,8 @@ Partial Public Class frmNomineeDetails
                 End With
             Catch ex As Exception
                 HandleException(ex, Nothing)
+            Finally
+                retval.Dispose()
             End Try
         Catch ex As Exception
             HandleException(ex, Nothing)
