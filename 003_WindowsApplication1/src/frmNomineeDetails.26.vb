@@ -117,7 +117,7 @@ Partial Public Class frmNomineeDetails
                 Exit Sub
             End If
             With Me.lecdslcustsubstatus
-                If Me.ntxtcdslproduct.Text.Trim <> "CDMDL-26" Or Me.ntxtcdslproduct.Text.Trim <> "CDMDL-21" Or Me.ntxtcdslproduct.Text.Trim <> "CDMDL-24" Or Me.ntxtcdslproduct.Text.Trim <> "CDMDL-27" Or Me.ntxtcdslproduct.Text.Trim <> "CDMDL-28" Then
+                If Me.ntxtcdslproduct.Text.Trim <> "CDMDL-26" And Me.ntxtcdslproduct.Text.Trim <> "CDMDL-21" And Me.ntxtcdslproduct.Text.Trim <> "CDMDL-24" And Me.ntxtcdslproduct.Text.Trim <> "CDMDL-27" And Me.ntxtcdslproduct.Text.Trim <> "CDMDL-28" Then
                     Me.chknmguardiancorreadd.Enabled = True
                     Me.chknmguardianpermeadd.Enabled = True
                 End If
@@ -175,7 +175,7 @@ Partial Public Class frmNomineeDetails
 
 
             lecdslcuststatus_HandleCreated(sender, e)
-            lecdslcuststatus_HandleCreated(sender, e)
+            lecdslcustsubstatus_HandleCreated(sender, e)
 
         Catch ex As Exception
             CatchExceptionError(ex, Nothing)
@@ -194,7 +194,7 @@ Partial Public Class frmNomineeDetails
              ctxtcdslnomineeaddress3.Text = "" Or _
              ctxtcdslnomineecity.Text = "" Or _
              ctxtcdslnomineepin.Text = "" Or _
-             lecdslnomineecountry.EditValue.ToString = "" Or _
+             Convert.ToString(lecdslnomineecountry.EditValue) = "" Or _
              ctxtcdslnomineestate.Text = "" Then
 
             fn_validatenomineedetails = True
