@@ -59,20 +59,20 @@ Partial Public Class frmNomineeDetails
     Private Sub ctxtldshguaradd3_Validated(sender As Object, e As EventArgs) Handles ctxtldshguaradd3.Validated, ctxtldshguaradd3.EditValueChanged
         Select Case SNO
             Case 2, 3
-                Me.ctxtcdsl3rdnmguaraddress3.Text = sender.Text
+                Me.ctxtcdsl2ndnmguaraddress3.Text = sender.Text
             Case 4, 5
-                Me.ctxtnsdl3rdguaraddress3.Text = sender.Text
+                Me.ctxtnsdl2ndguaraddress3.Text = sender.Text
             Case 6, 7
-                Me.ctxtcdsl3rdnmguaraddress3.Text = sender.Text
-                Me.ctxtnsdl3rdguaraddress3.Text = sender.Text
+                Me.ctxtcdsl2ndnmguaraddress3.Text = sender.Text
+                Me.ctxtnsdl2ndguaraddress3.Text = sender.Text
         End Select
 
     End Sub
     Private Sub ctxtldshguarcountry_Validated(sender As Object, e As EventArgs) Handles ctxtldshguarcountry.Validated, ctxtldshguarcountry.EditValueChanged
         Select Case SNO
             Case 2, 3, 6, 7
-                Me.lecdsl2ndnmguarcountry.Text = sender.Text.DataSource.Weblist
-                Me.lecdsl2ndnmguarcountry.EditValue = sender.Text.DataSource.Weblist
+                Me.lecdsl2ndnmguarcountry.Text = sender.Text
+                Me.lecdsl2ndnmguarcountry.EditValue = sender.Text
         End Select
 
     End Sub
@@ -122,10 +122,10 @@ Partial Public Class frmNomineeDetails
             Case 2, 3
                 Me.ctxtcdsl2ndnmguarcity.Text = sender.Text
             Case 4, 5
-                Me.ctxtnsdl2ndnomaddress4.Text = sender.Text
+                Me.ctxtnsdl2ndguaraddress4.Text = sender.Text
             Case 6, 7
                 Me.ctxtcdsl2ndnmguarcity.Text = sender.Text
-                Me.ctxtnsdl2ndnomaddress4.Text = sender.Text
+                Me.ctxtnsdl2ndguaraddress4.Text = sender.Text
 
         End Select
 
