@@ -215,7 +215,7 @@ Partial Public Class frmNomineeDetails
             Case 2, 3
 
                 ' Example: "A B C D" has count 3, giving first "A", middle "B C", last "D". Counts
-                ' above 4 match no branch, so the cdsl name fields keep their old values.
+                ' of 4 or more put every part between the first and the last into the middle name.
                 If llngSpCount = 0 Then 'Only First Name Not even a space are there
 
                     ctxtcdsl3rdnomfirstname.Text = larrSpliKYCName(0)
@@ -240,11 +240,11 @@ Partial Public Class frmNomineeDetails
                     ctxtcdsl3rdnommiddlename.Text = String.Join(" ", larrSpliKYCName(1), larrSpliKYCName(2))
                     ctxtcdsl3rdnomlastname.Text = larrSpliKYCName(3)
 
-                ElseIf llngSpCount = 4 Then
+                ElseIf llngSpCount >= 4 Then
 
                     ctxtcdsl3rdnomfirstname.Text = larrSpliKYCName(0)
-                    ctxtcdsl3rdnommiddlename.Text = String.Join(" ", larrSpliKYCName(1), larrSpliKYCName(2), larrSpliKYCName(3))
-                    ctxtcdsl3rdnomlastname.Text = larrSpliKYCName(4)
+                    ctxtcdsl3rdnommiddlename.Text = String.Join(" ", larrSpliKYCName, 1, llngSpCount - 1)
+                    ctxtcdsl3rdnomlastname.Text = larrSpliKYCName(llngSpCount)
 
                 End If
             Case 4, 5
@@ -276,11 +276,11 @@ Partial Public Class frmNomineeDetails
                     ctxtcdsl3rdnommiddlename.Text = String.Join(" ", larrSpliKYCName(1), larrSpliKYCName(2))
                     ctxtcdsl3rdnomlastname.Text = larrSpliKYCName(3)
 
-                ElseIf llngSpCount = 4 Then
+                ElseIf llngSpCount >= 4 Then
 
                     ctxtcdsl3rdnomfirstname.Text = larrSpliKYCName(0)
-                    ctxtcdsl3rdnommiddlename.Text = String.Join(" ", larrSpliKYCName(1), larrSpliKYCName(2), larrSpliKYCName(3))
-                    ctxtcdsl3rdnomlastname.Text = larrSpliKYCName(4)
+                    ctxtcdsl3rdnommiddlename.Text = String.Join(" ", larrSpliKYCName, 1, llngSpCount - 1)
+                    ctxtcdsl3rdnomlastname.Text = larrSpliKYCName(llngSpCount)
 
                 End If
 
