@@ -154,9 +154,13 @@ Partial Public Class frmNomineeDetails
             ' This uses the original string id, not SelectedClientPosn. It also runs when the
             ' basic lookup found nothing.
             Dim strrequest As String = clsClientMaster.getnomineedetail(CcmApp.DatabaseType, 1, cClientId, "", CcmApp.DbConnection)
-            ' The service error message is collected in errmsg but never read. A failed call shows
-            ' up only as a null or empty table.
+            ' The service error message is collected in errmsg. When it is set, the message is
+            ' shown and the nominee name is cleared.
             UpdateDetails1 = CcmServiceHelper.GetServiceTable(strrequest, CcmApp.ServiceUrl, CcmApp.ServiceUser, CcmApp.ServiceTokens(0), errmsg, CcmApp.DbConnection)
+            If Not String.IsNullOrEmpty(errmsg) Then
+                boomclass = ""
+                XtraMessageBox.Show(Me, errmsg)
+            End If
             If UpdateDetails1 IsNot Nothing Then
                 ' With no nominee row, boomclass keeps its earlier value.
                 If UpdateDetails1.Rows.Count > 0 Then
