@@ -37,12 +37,22 @@ Partial Public Class frmNomineeDetails
     End Sub
 
     ''' <summary>
-    ''' Runs only on Validated, so the split happens once the name is complete. A blank name returns
-    ''' early and leaves the earlier copied parts in place.
+    ''' Runs only on Validated, so the split happens once the name is complete. A blank name clears
+    ''' the earlier copied parts and returns early.
     ''' </summary>
     Private Sub CBx3rdGuardianNameYes_CheckedChanged(sender As Object, e As EventArgs) Handles ctxtldthguarname.Validated
 
         If ctxtldthguarname.Text.ToString().Trim() = "" Then
+            Select Case DepositoryType
+                Case 2, 3, 6, 7
+                    ctxtcdsl3rdnmguarfirstname.Text = ""
+                    ctxtcdsl3rdnmguarmiddlename.Text = " "
+                    ctxtcdsl3rdnmguarlastname.Text = " "
+            End Select
+            Select Case DepositoryType
+                Case 4, 5, 6, 7
+                    ctxtnsdl3rdnomguarname.Text = sender.Text
+            End Select
             Exit Sub
         End If
 
@@ -50,8 +60,8 @@ Partial Public Class frmNomineeDetails
         Dim space As Integer = 0
         ' The branch below depends on what getSpace returns. values comes from splitting on single
         ' spaces, so two spaces in a row give an empty entry. For example, with "A B C D" and a
-        ' result of 3, first is A, middle is "B C" and last is D. Any result other than 0 to 4
-        ' sets none of the three fields.
+        ' result of 3, first is A, middle is "B C" and last is D. A result above 4 puts every
+        ' part between the first and the last into middle.
         space = CInt(getSpace(ctxtldthguarname.Text.Trim()))
 
         Dim values() As String = valu.Split(" "c)
@@ -80,6 +90,10 @@ Partial Public Class frmNomineeDetails
                     ctxtcdsl3rdnmguarfirstname.Text = values(0)
                     ctxtcdsl3rdnmguarmiddlename.Text = String.Join(" ", values(1), values(2), values(3))
                     ctxtcdsl3rdnmguarlastname.Text = values(4)
+                ElseIf space > 4 Then
+                    ctxtcdsl3rdnmguarfirstname.Text = values(0)
+                    ctxtcdsl3rdnmguarmiddlename.Text = String.Join(" ", values, 1, values.Length - 2)
+                    ctxtcdsl3rdnmguarlastname.Text = values(values.Length - 1)
                 End If
                 'ADDON13AUG17018-22AUG17
             Case 4, 5
@@ -107,6 +121,10 @@ Partial Public Class frmNomineeDetails
                     ctxtcdsl3rdnmguarfirstname.Text = values(0)
                     ctxtcdsl3rdnmguarmiddlename.Text = String.Join(" ", values(1), values(2), values(3))
                     ctxtcdsl3rdnmguarlastname.Text = values(4)
+                ElseIf space > 4 Then
+                    ctxtcdsl3rdnmguarfirstname.Text = values(0)
+                    ctxtcdsl3rdnmguarmiddlename.Text = String.Join(" ", values, 1, values.Length - 2)
+                    ctxtcdsl3rdnmguarlastname.Text = values(values.Length - 1)
                 End If
                 ' Types 6 and 7 fill both the split fields and the whole-name field.
                 ctxtnsdl3rdnomguarname.Text = sender.Text
