@@ -112,8 +112,9 @@ Partial Public Class frmNomineeDetails
                 ' Cancelling keeps focus in the date field and stops Validated from firing, so the
                 ' depository date fields are not updated.
                 e.Cancel = True
+            Else
+                ctxtldthnompan.Focus()
             End If
-            ctxtldthnompan.Focus()
         End If
     End Sub
 
@@ -159,6 +160,7 @@ Partial Public Class frmNomineeDetails
                     End If
             End Select
         End With
+        frmcommonsearch.Dispose()
 
 
     End Sub
