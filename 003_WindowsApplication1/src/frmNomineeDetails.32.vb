@@ -23,11 +23,11 @@ Partial Public Class frmNomineeDetails
         ' relation below.
         If leldnomineerelation.Text <> "" Then
             Select Case _customerType
-                ' Only customer types 3, 5, 6 and 7 get past this outer Select for the first
-                ' nominee. Types 2 and 4 are handled for the second nominee only.
-                Case 3, 5 To 7
-                    ' Of the types the outer Select admits, only 3 reaches the first branch and
-                    ' only 5 the second. Types 6 and 7 pass the outer test but change nothing.
+                ' Only customer types 2 to 7 get past this outer Select for the first
+                ' nominee.
+                Case 2 To 7
+                    ' Of the types the outer Select admits, 2 and 3 reach the first branch and
+                    ' 4 and 5 the second. Types 6 and 7 pass the outer test but change nothing.
                     Select Case _customerType
                         Case 2, 3
                             ' Option Compare Text makes these comparisons case-insensitive, so
@@ -95,7 +95,7 @@ Partial Public Class frmNomineeDetails
                                 lecdslnomrelation.EditValue = "99"
                             End If
 
-                        ' Customer type 5 fills the lensdl field for the first nominee. The lecdsl
+                        ' Customer types 4 and 5 fill the lensdl field for the first nominee. The lecdsl
                         ' field above is left untouched, so a value set there under another type
                         ' stays.
                         Case 4, 5
@@ -227,8 +227,7 @@ Partial Public Class frmNomineeDetails
                         lecdslthnomrelation.EditValue = "99"
                     End If
 
-                ' For type 5, both nominees write to their lensdl fields. For type 4, only the
-                ' second nominee is mapped, because the first nominee's outer Select excludes 4.
+                ' For types 4 and 5, both nominees write to their lensdl fields.
                 Case 4, 5
                     If leldthnomrelation.Text = "FATHER" Then
                         lensdlthrelation.EditValue = "03"
