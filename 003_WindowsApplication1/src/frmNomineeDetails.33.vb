@@ -56,7 +56,7 @@ Partial Public Class frmNomineeDetails
             strSql = strSql & "'" & grpid & "' grpseq"
             ' ORDER BY 6 sorts by select position, currently Nom_Add1; adding or removing a column
             ' before it changes the sort.
-            strSql &= " FROM CCM_GTY_CDSLBENF_NOM R,CCM_GTY_NOM N WHERE trim(N.phis_clno(+))='@pid' AND R.PH_FOLIONUM(+)=N.phis_clno ORDER BY 6,nom_name"
+            strSql &= " FROM CCM_GTY_CDSLBENF_NOM R,CCM_GTY_NOM N WHERE trim(N.phis_clno(+))='" & Replace(ccomclno, "'", "''") & "' AND R.PH_FOLIONUM(+)=N.phis_clno ORDER BY 6,nom_name"
 
             ' The random suffix goes after "--", so it is an SQL comment that must stay last and
             ' cannot alter the rows returned.
