@@ -76,11 +76,11 @@ Partial Public Class frmNomineeDetails
                     repolenomlname.Name = "repolenomlname"
                     grvwcdslnominee.Columns.Item(rowlenomlname.Name).ColumnEdit = repolenomlname
                 ElseIf strType = enmCDSLNominee.Guardian Then
-                    repolenomlname.CharacterCasing = CharacterCasing.Upper
-                    repolenomlname.MaxLength = 30
-                    repolenomlname.Tag = 2
-                    repolenomlname.Name = "repolenomlname"
-                    grvwcdslnmguardian.Columns.Item(rowlenomlname.Name).ColumnEdit = repolenomlname
+                    repolenomguarlname.CharacterCasing = CharacterCasing.Upper
+                    repolenomguarlname.MaxLength = 30
+                    repolenomguarlname.Tag = 2
+                    repolenomguarlname.Name = "repolenomguarlname"
+                    grvwcdslnmguardian.Columns.Item(rowlenomlname.Name).ColumnEdit = repolenomguarlname
                 End If
 
             Case rowlenomchperadd.Name
