@@ -48,6 +48,13 @@ Partial Public Class frmNomineeDetails
 
             ' An empty value skips every check, so a blank tax ID passes.
             If sender.EditValue.ToString <> "" Then
+                If sender.EditValue.ToString.Length < 10 Then
+                    XtraMessageBox.Show("PAN should be in 5 Alphabet, 4 Numbers and 1 Alphabet formate.", "Alert")
+                    e.Cancel = True
+                    sender.SelectAll()
+                    Exit Sub
+                End If
+
                 chk = crval.Validate(sender, sender.EditValue.ToString.Substring(0, 5), struhid, "PAN", False)
                 If (chk = False) Then
                     Dim success As DialogResult = XtraMessageBox.Show("PAN should be in 5 Alphabet, 4 Numbers and 1 Alphabet formate.", "Alert")
@@ -96,13 +103,12 @@ Partial Public Class frmNomineeDetails
                 Exit Sub
             End If
 
-            If sender.EditValue.IndexOf("@") < 0 Then
-                If Not (lCommon.LD_EmailCheck(sender.EditValue, False)) Then
-                    Dim success As DialogResult = XtraMessageBox.Show("Please Enter Valid Email id", "Alert", MessageBoxButtons.OK)
-                    sender.SelectAll()
-                    lCommon = Nothing
-                    Exit Sub
-                End If
+            If sender.EditValue.IndexOf("@") < 0 OrElse Not (lCommon.LD_EmailCheck(sender.EditValue, False)) Then
+                Dim success As DialogResult = XtraMessageBox.Show("Please Enter Valid Email id", "Alert", MessageBoxButtons.OK)
+                e.Cancel = True
+                sender.SelectAll()
+                lCommon = Nothing
+                Exit Sub
             End If
         Catch ex As Exception
             PublicRoutines.ErrorDescription(ex, Nothing)
@@ -126,6 +132,7 @@ Partial Public Class frmNomineeDetails
             Dim vardob As DateTime = sender.Text
             Dim str As String = "Enter Proper Date"
             If ValidDOB(vardob, str) = False Then
+                e.Cancel = True
                 Exit Sub
             End If
 
@@ -152,6 +159,7 @@ Partial Public Class frmNomineeDetails
             Dim vardob As DateTime = sender.Text
             Dim str As String = "Enter Proper Date"
             If ValidDOB(vardob, str) = False Then
+                e.Cancel = True
                 Exit Sub
             End If
 
@@ -232,7 +240,10 @@ Partial Public Class frmNomineeDetails
             Dim CheckEditClicked As DevExpress.XtraEditors.CheckEdit = sender
             Dim selectRows() As Integer = grvwcdslnominee.GetSelectedRows()
             For Each rowHandle In selectRows
-                If Not IsDBNull(grvwcdslnominee.GetRowCellValue(rowHandle, "lf_name").ToString()) And grvwcdslnominee.GetRowCellValue(rowHandle, "sharper").ToString() = Nothing Then
+                If String.IsNullOrWhiteSpace(Convert.ToString(grvwcdslnominee.GetRowCellValue(rowHandle, "lf_name"))) Then
+                    XtraMessageBox.Show("Please select Nominee to fill the details.")
+                    Exit Sub
+                ElseIf String.IsNullOrWhiteSpace(Convert.ToString(grvwcdslnominee.GetRowCellValue(rowHandle, "sharper"))) Then
                     Dim success As DialogResult = XtraMessageBox.Show("No share allocated for this Nominee. First allocate share then add address.")
                     Exit Sub
                 Else
