@@ -45,7 +45,7 @@ Partial Public Class frmNomineeDetails
                 End If
                 ' Sender is late-bound. Unchecking blanks the seven address cells rather than
                 ' restoring what they held before.
-                If sender.checked = CheckState.Checked Then
+                If CBool(sender.checked) Then
                     grvwcdslnmguardian.SetRowCellValue(introw, StringPool.Str(1507153), strguaradres1)
                     grvwcdslnmguardian.SetRowCellValue(introw, StringPool.Str(1507211), strguaradres2)
                     grvwcdslnmguardian.SetRowCellValue(introw, StringPool.Str(1506664), strguaradres3)
@@ -89,7 +89,7 @@ Partial Public Class frmNomineeDetails
                     dsmesg = DevExpress.XtraEditors.XtraMessageBox.Show(StringPool.Str(2248978))
                     Exit For
                 End If
-                If sender.checked = CheckState.Checked Then
+                If CBool(sender.checked) Then
                     grvwcdslnmguardian.SetRowCellValue(introw, StringPool.Str(1507153), strguarperadres1)
                     grvwcdslnmguardian.SetRowCellValue(introw, StringPool.Str(1507211), strguarperadres2)
                     grvwcdslnmguardian.SetRowCellValue(introw, StringPool.Str(1506664), strguarperadres3)
@@ -142,7 +142,7 @@ Partial Public Class frmNomineeDetails
         Dim intRowIndex() As Integer
         intRowIndex = grvwcdslnominee.GetSelectedRows
         For Each introw In intRowIndex
-            If sender.checked = CheckState.Checked Then
+            If CBool(sender.checked) Then
                 grvwcdslnominee.SetRowCellValue(introw, StringPool.Str(1280714), StringPool.Str(2193))
             Else
                 grvwcdslnominee.SetRowCellValue(introw, StringPool.Str(1280714), StringPool.Str(2134))
@@ -158,7 +158,7 @@ Partial Public Class frmNomineeDetails
         Dim intRowIndex() As Integer
         intRowIndex = grvwcdslnmguardian.GetSelectedRows
         For Each introw In intRowIndex
-            If sender.checked = CheckState.Checked Then
+            If CBool(sender.checked) Then
                 grvwcdslnmguardian.SetRowCellValue(introw, StringPool.Str(1280714), StringPool.Str(2193))
             Else
                 grvwcdslnmguardian.SetRowCellValue(introw, StringPool.Str(1280714), StringPool.Str(2134))
@@ -173,7 +173,7 @@ Partial Public Class frmNomineeDetails
         For Each introw In intRowIndex
 
             ' An empty relation skips the lookup and leaves the row's details unchanged.
-            If sender.EditValue.ToString <> "" Then
+            If Convert.ToString(sender.EditValue) <> "" Then
                 Dim dtblnomdetails As DataTable
                 Dim strrelid As String = sender.EditValue.ToString
                 Dim strsqlnom As String = StringPool.Str(6004594)
