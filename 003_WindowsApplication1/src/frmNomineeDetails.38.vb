@@ -108,9 +108,9 @@ Partial Public Class frmNomineeDetails
                 ctxtidproofno.Text = "-"
                 Dim result As System.Windows.Forms.DialogResult
                 result = XtraMessageBox.Show("Kindly enter Nominee PAN")
-                ' Focus goes to the PAN box and then to the proof box, so the proof box keeps it.
-                Dim focusPan As Boolean = ctxtldnomineepan.Focus()
+                ' Focus goes to the proof box and then to the PAN box, so the PAN box keeps it.
                 Dim focusProof As Boolean = ctxtidproofno.Focus()
+                Dim focusPan As Boolean = ctxtldnomineepan.Focus()
             Else
                 ctxtidproofno.Text = ctxtldnomineepan.Text
             End If
@@ -125,7 +125,7 @@ Partial Public Class frmNomineeDetails
         ElseIf leldnomidproof.EditValue = "N" Then
             ' A proof number left over from the PAN or UID choice is swapped for "-". Because "-"
             ' is not blank, the passport prompt below does not appear for it.
-            If ctxtidproofno.Text.Trim = ctxtldnomineepan.Text.Trim Or ctxtidproofno.Text.Trim = ctxtldnomuid.Text.Trim Then
+            If ctxtidproofno.Text.Trim <> "" And (ctxtidproofno.Text.Trim = ctxtldnomineepan.Text.Trim Or ctxtidproofno.Text.Trim = ctxtldnomuid.Text.Trim) Then
                 ctxtidproofno.Text = "-"
             End If
             If ctxtidproofno.Text.Trim = "" Then
@@ -189,7 +189,7 @@ Partial Public Class frmNomineeDetails
                 ctxtidprof2.Text = ctxtldshnomuid.Text
             End If
         ElseIf leldshnomidproof.EditValue = "N" Then
-            If ctxtidprof2.Text.Trim = ctxtldshnompan.Text.Trim Or ctxtidprof2.Text.Trim = ctxtldshnomuid.Text.Trim Then
+            If ctxtidprof2.Text.Trim <> "" And (ctxtidprof2.Text.Trim = ctxtldshnompan.Text.Trim Or ctxtidprof2.Text.Trim = ctxtldshnomuid.Text.Trim) Then
                 ctxtidprof2.Text = "-"
             End If
             If ctxtidprof2.Text.Trim = "" Then
