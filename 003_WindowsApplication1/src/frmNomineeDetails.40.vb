@@ -226,7 +226,7 @@ Partial Public Class frmNomineeDetails
         Dim view As GridView = CType(sender, GridView)
         ' Only the nominee-name column is checked for duplicates.
         If view.FocusedColumn.FieldName = "FCLNOMNAME" Then
-            Dim strcurrentvalue As String = e.Value.ToString()
+            Dim strcurrentvalue As String = Convert.ToString(e.Value)
             ' FocusedRowHandle is passed so that the row being edited is excluded from the search.
             If IsDuplicate(strcurrentvalue, view.FocusedRowHandle) Then
                 ' An invalid value keeps the cell editor open and shows the error text.
