@@ -141,7 +141,7 @@ Partial Class frmNomineeDetails
                         repolensdlnomchperadd.Name = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6010389)
                         grvwnsdlnom.Columns(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1550163)).ColumnEdit = repolensdlnomchperadd
                     ElseIf strGridType = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2246215) Then
-                        repolenomguarchperadd.AutoHeight = False
+                        repolensdlguarchperadd.AutoHeight = False
                         repolensdlguarchperadd.NullStyle = DevExpress.XtraEditors.Controls.StyleIndeterminate.Grayed
                         ' These use the same checked and unchecked values as the grvwnsdlnom copy,
                         ' so both grids store this flag alike.
@@ -163,7 +163,7 @@ Partial Class frmNomineeDetails
                         repolensdlnomchcorradd.Name = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6010477)
                         grvwnsdlnom.Columns(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1502303)).ColumnEdit = repolensdlnomchcorradd
                     ElseIf strGridType = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2246215) Then
-                        repolenomguarchcorradd.AutoHeight = False
+                        repolensdlguarchcorradd.AutoHeight = False
                         repolensdlguarchcorradd.NullStyle = DevExpress.XtraEditors.Controls.StyleIndeterminate.Grayed
                         repolensdlguarchcorradd.ValueChecked = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38015)
                         repolensdlguarchcorradd.ValueGrayed = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38878)
@@ -383,6 +383,7 @@ Partial Class frmNomineeDetails
                                     .TextEditStyle = 2
                                     .NullText = ""
                                 End With
+                                grvwnsdlguar.Columns(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1444493)).ColumnEdit = repolenomguarRelid
                             End If
                         End If
                         dtData.Dispose()
