@@ -61,9 +61,8 @@ Partial Public Class frmNomineeDetails
                         ' The new row is committed here, before the focus moves. The returned flag
                         ' is not used.
                         Dim lintrowhandle As Boolean = grvwnsdlnom.UpdateCurrentRow()
-                        ' The two cell values below go to the row at this handle, not to the
-                        ' handle AddNewRow left focused.
-                        grvwnsdlnom.FocusedRowHandle = grvwnsdlnom.RowCount
+                        ' The two cell values below go to the new row, the last one.
+                        grvwnsdlnom.FocusedRowHandle = grvwnsdlnom.RowCount - 1
                         ' The new row starts with 0 in this column and the next serial in the
                         ' serial column.
                         grvwnsdlnom.SetRowCellValue(grvwnsdlnom.FocusedRowHandle, cdscommon.Messages.Getmessages(1723701).ToString, 0)
@@ -130,7 +129,7 @@ Partial Public Class frmNomineeDetails
                     End If
                     ' Unchecking blanks the same five cells. It does not restore what they held
                     ' before the box was checked.
-                    If sender.Checked = CheckState.Checked Then
+                    If CBool(sender.Checked) Then
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444841).ToString, cstrnsdlperadd1)
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444904).ToString, cstrnsdlperadd2)
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444967).ToString, cstrnsdlperadd3)
@@ -195,7 +194,7 @@ Partial Public Class frmNomineeDetails
                             Exit Sub
                         End If
                     End If
-                    If sender.Checked = CheckState.Checked Then
+                    If CBool(sender.Checked) Then
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444841).ToString, cstrnsdlcorradd1)
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444904).ToString, cstrnsdlcorradd2)
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444967).ToString, cstrnsdlcorradd3)
@@ -257,7 +256,7 @@ Partial Public Class frmNomineeDetails
                             Exit Sub
                         End If
                     End If
-                    If sender.Checked = CheckState.Checked Then
+                    If CBool(sender.Checked) Then
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444841).ToString, cstrnsdlcorradd1)
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444904).ToString, cstrnsdlcorradd2)
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444967).ToString, cstrnsdlcorradd3)
@@ -268,7 +267,7 @@ Partial Public Class frmNomineeDetails
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444904).ToString, String.Empty)
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444967).ToString, String.Empty)
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1376237).ToString, String.Empty)
-                        .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(2249015).ToString, String.Empty)
+                        .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1376813).ToString, String.Empty)
                     End If
                 Next
             End With
@@ -318,7 +317,7 @@ Partial Public Class frmNomineeDetails
                     End If
                     ' Unchecking blanks the five address cells rather than restoring their earlier
                     ' values.
-                    If sender.Checked = CheckState.Checked Then
+                    If CBool(sender.Checked) Then
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444841).ToString, cstrnsdlperadd1)
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444904).ToString, cstrnsdlperadd2)
                         .SetRowCellValue(cintnsdlddosrno, cdscommon.Messages.Getmessages(1444967).ToString, cstrnsdlperadd3)
