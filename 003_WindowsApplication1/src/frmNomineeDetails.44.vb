@@ -77,7 +77,7 @@ Partial Public Class frmNomineeDetails
 
                         'loop through all guarantors
                         For j As Integer = 0 To grvwnsdlguar.RowCount - 1
-                            strCellValue = CStr(grvwnsdlguar.GetRowCellValue(j, rsb.SqlStore(1723714)))
+                            strCellValue = CStr(If(IsDBNull(grvwnsdlguar.GetRowCellValue(j, rsb.SqlStore(1723714))), Nothing, grvwnsdlguar.GetRowCellValue(j, rsb.SqlStore(1723714))))
                             ' A guarantor row already carrying this nominee's number skips the
                             ' nominee, so pressing Enter again adds no second guarantor for the
                             ' same nominee.
@@ -94,7 +94,7 @@ Partial Public Class frmNomineeDetails
 
                         grvwnsdlguar.AddNewRow()
                         Dim succ As Boolean = grvwnsdlguar.UpdateCurrentRow()
-                        grvwnsdlguar.FocusedRowHandle = grvwnsdlguar.RowCount
+                        grvwnsdlguar.FocusedRowHandle = grvwnsdlguar.RowCount - 1
                         grvwnsdlguar.SetRowCellValue(grvwnsdlguar.FocusedRowHandle, rsb.SqlStore(1723701), 0)
                         grvwnsdlguar.SetRowCellValue(grvwnsdlguar.FocusedRowHandle, rsb.SqlStore(1723714), intguarnumber)
 
@@ -158,9 +158,7 @@ NextNominee:
             ' No and Cancel both leave the grid unchanged.
             response = DevExpress.XtraEditors.XtraMessageBox.Show(rsb.SqlStore(1723565), rsb.SqlStore(1127371) + Me.Text, MessageBoxButtons.YesNoCancel)
             If response = Windows.Forms.DialogResult.Yes Then
-                ' This is skipped when focus sits at handle RowCount, which is where this method
-                ' leaves it after adding a row. A second Enter adds nothing until focus moves to
-                ' an existing row.
+                ' This is skipped when focus sits at handle RowCount.
                 If grvwldnom.RowCount <> grvwldnom.FocusedRowHandle Then
 
                     ' The floor of 3 makes the first generated number at least 4: rows numbered 1
@@ -175,7 +173,7 @@ NextNominee:
                     intnomCount = intMaxNumber + 1
                     grvwldnom.AddNewRow()
                     grvwldnom.UpdateCurrentRow()
-                    grvwldnom.FocusedRowHandle = grvwldnom.RowCount
+                    grvwldnom.FocusedRowHandle = grvwldnom.RowCount - 1
                     grvwldnom.SetRowCellValue(grvwldnom.FocusedRowHandle, rsb.SqlStore(1723701), 0)
                     grvwldnom.SetRowCellValue(grvwldnom.FocusedRowHandle, rsb.SqlStore(1723680), intnomCount) 'set the nominee number to the next number
 
