@@ -124,7 +124,7 @@ Partial Public Class frmNomineeDetails
                         .SetRowCellValue(Flagothadd, "{NAdd1}", String.Empty)
                         .SetRowCellValue(Flagothadd, "{NAdd2}", String.Empty)
                         .SetRowCellValue(Flagothadd, "{NPin}", String.Empty)
-                        .SetRowCellValue(Flagothadd, "{PhoneNo}", String.Empty)
+                        .SetRowCellValue(Flagothadd, "{ContactNumber}", String.Empty)
                         .SetRowCellValue(Flagothadd, "{NCity}", String.Empty)
                         .SetRowCellValue(Flagothadd, "{NState}", String.Empty)
 
@@ -183,7 +183,7 @@ Partial Public Class frmNomineeDetails
                         .SetRowCellValue(Flagothadd, "{NAdd1}", String.Empty)
                         .SetRowCellValue(Flagothadd, "{NAdd2}", String.Empty)
                         .SetRowCellValue(Flagothadd, "{NPin}", String.Empty)
-                        .SetRowCellValue(Flagothadd, "{PhoneNo}", String.Empty)
+                        .SetRowCellValue(Flagothadd, "{ContactNumber}", String.Empty)
                         .SetRowCellValue(Flagothadd, "{NCity}", String.Empty)
                         .SetRowCellValue(Flagothadd, "{NState}", String.Empty)
 
