@@ -51,7 +51,7 @@ Partial Public Class frmNomineeDetails
                     view.SetRowCellValue(pidx, "rpaddprsnp", String.Empty)
                     view.SetRowCellValue(pidx, "nomsex", String.Empty)
                     view.SetRowCellValue(pidx, "nomdob", String.Empty)
-                    view.SetRowCellValue(pidx, "rpaddproofno", String.Empty)
+                    view.SetRowCellValue(pidx, "rpaddprsnn", String.Empty)
                 End If
             Next idx
         Catch ex As Exception
@@ -120,10 +120,12 @@ Partial Public Class frmNomineeDetails
                 sender.EditValue = selval
             End If
         End With
+        citemidc.Dispose()
     End Sub
 
     Private Sub repoleldnomidproof_Validating(sender As Object, e As CancelEventArgs) Handles repoleldnomidproof.Validating
-        Dim cidproofnomString = grvwldnom.GetRowCellValue(pidx, "nomidprooftype").ToString.Trim
+        pidx = grvwldnom.FocusedRowHandle
+        Dim cidproofnomString = Convert.ToString(grvwldnom.GetRowCellValue(pidx, "nomidprooftype")).Trim
         ' With Option Compare Text this match is case-insensitive, so "pan" or "Pan" also take
         ' this branch.
         If cidproofnomString = "PAN" Then
@@ -163,12 +165,13 @@ Partial Public Class frmNomineeDetails
                 grvwldnom.ShowEditor()
             End Try
         ElseIf cidproofnomString = "Aadhar" Then
-            Dim cnomiadhaar = grvwldnom.GetRowCellValue(pidx, "pan").ToString.Trim
-            ' The ID must be exactly 12 characters after trimming. Unlike the PAN branch, e.Cancel
-            ' is not set here, so focus can still leave the cell.
+            Dim cnomiadhaar = grvwldnom.GetRowCellValue(pidx, "nomidproof").ToString.Trim
+            ' The ID must be exactly 12 characters after trimming. As in the PAN branch, e.Cancel
+            ' is set here, so focus stays in the cell.
             If (cnomiadhaar = "" OrElse cnomiadhaar.Length <> 12) Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Invalid Aadhaar entered for ID Proof number. Aadhar masking is not supported before Underwriting in CC.Kindly enter Unmask Aadhaar in ID Proof No field for Nominee Type: " + grvwldnom.GetRowCellValue(pidx, "nomtype").ToString())
-                grvwldnom.FocusedColumn = grvwldnom.Columns("pan")
+                e.Cancel = True
+                grvwldnom.FocusedColumn = grvwldnom.Columns("nomidproof")
                 grvwldnom.ShowEditor()
             Else
                 grvwldnom.SetRowCellValue(pidx, "aadhaar", cnomiadhaar)
