@@ -27,11 +27,11 @@ Partial Public Class frmNomineeDetails
                         tmp_Frmnom = grvwldnom.GetRowCellValue(i, "NOMINEENO").ToString
                         Dim f_Show As GridColumn
                         For j As Integer = 0 To grvwldguar.RowCount - 1
-                            f_Compare = grvwldguar.GetRowCellValue(j, "FROMNOMINEENO")
+                            f_Compare = Convert.ToString(grvwldguar.GetRowCellValue(j, "FROMNOMINEENO"))
                             ' A guardian row for this nominee already exists, so the add is
                             ' skipped. Enter never creates a second guardian row for the same
                             ' nominee number.
-                            If CDbl(f_Compare) = tmp_Frmnom Then
+                            If IsNumeric(f_Compare) AndAlso CDbl(f_Compare) = tmp_Frmnom Then
                                 GoTo next_loop
                             Else
                                 If f_Compare IsNot Nothing AndAlso IsNumeric(f_Compare) Then
@@ -42,7 +42,7 @@ Partial Public Class frmNomineeDetails
                         tmp_Frmnom = grvwldnom.GetRowCellValue(i, "NOMINEENO").ToString
                         grvwldguar.AddNewRow()
                         Dim rslt As Boolean = grvwldguar.UpdateCurrentRow()
-                        grvwldguar.FocusedRowHandle = grvwldguar.RowCount
+                        grvwldguar.FocusedRowHandle = grvwldguar.RowCount - 1
                         grvwldguar.SetRowCellValue(grvwldguar.FocusedRowHandle, "TRANNO", 0)
                         grvwldguar.SetRowCellValue(grvwldguar.FocusedRowHandle, "FROMNOMINEENO", tmp_Frmnom)
                         ' This locks the whole FROMNOMINEENO column, not only the new row.
@@ -117,14 +117,14 @@ next_loop:
                 If lefhnsldincap.Text.ToString.ToUpper = "Y" Then
                     ctxtnsdlnomno.Text = "1"
                     leshnsdlincap.Text = "NO"
-                    lethcdslincap.Text = "NO"
+                    lethnsdlincap.Text = "NO"
                     GoTo NSDL_NOM
                 ElseIf leshnsdlincap.Text.ToString.ToString = "Y" Then
                     ctxtnsdlnomno.Text = "2"
                     lefhnsldincap.Text = "NO"
-                    lethcdslincap.Text = "NO"
+                    lethnsdlincap.Text = "NO"
                     GoTo NSDL_NOM
-                ElseIf lethcdslincap.Text.ToString.ToUpper = "Y" Then
+                ElseIf lethnsdlincap.Text.ToString.ToUpper = "Y" Then
                     ctxtnsdlnomno.Text = "3"
                     leshnsdlincap.Text = "NO"
                     lefhnsldincap.Text = "NO"
@@ -179,7 +179,7 @@ NSDL_NOM:
     Private Sub cdslthnomrelation_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles lecdslthnomrelation.Validating
         ' Only "OTH" enables the free-text relation. Any other value disables the box and clears
         ' it, so no old text stays with a standard relation.
-        If lecdslthnomrelation.EditValue.ToString.ToUpper = "OTH" Then
+        If Convert.ToString(lecdslthnomrelation.EditValue).ToUpper = "OTH" Then
             ctxtcdslthreloth.Enabled = True
             ctxtcdslthreloth.Focus()
         Else
@@ -189,7 +189,7 @@ NSDL_NOM:
     End Sub
 
     Private Sub cdslshnomrelation_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles lecdslshnomrelation.Validating
-        If lecdslshnomrelation.EditValue.ToString.ToUpper = "OTH" Then
+        If Convert.ToString(lecdslshnomrelation.EditValue).ToUpper = "OTH" Then
             ctxtcdslshreloth.Enabled = True
             ctxtcdslshreloth.Focus()
         Else
@@ -199,7 +199,7 @@ NSDL_NOM:
     End Sub
 
     Private Sub cdslnomrelation_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles lecdslnomrelation.Validating
-        If lecdslnomrelation.EditValue.ToString.ToUpper = "OTH" Then
+        If Convert.ToString(lecdslnomrelation.EditValue).ToUpper = "OTH" Then
             ctxtcdslfhothrel.Enabled = True
             ctxtcdslfhothrel.Focus()
         Else
