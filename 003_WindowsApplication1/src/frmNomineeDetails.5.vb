@@ -34,7 +34,7 @@ Partial Public Class frmNomineeDetails
                     repoleldnomprefix.Name = "eldnomprefix"
                     grvwldnom.Columns(enumNomineeMembers.name).ColumnEdit = repoleldnomprefix
                 ElseIf applicantType = FormConstants.APPLICANT_TYPE_GUARDIAN Then
-                    repoleldnomprefix.Name = "eldguarprefix"
+                    repoleldguarprefix.Name = "eldguarprefix"
                     grvwldguar.Columns(enumNomineeMembers.name).ColumnEdit = repoleldguarprefix
                 End If
 
@@ -514,7 +514,7 @@ Partial Public Class frmNomineeDetails
                         .TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                         .NullText = ""
                     End With
-                    grvwldguar.Columns(enumNomineeMembers.state).ColumnEdit = repolenomguarState
+                    grvwldguar.Columns(enumNomineeMembers.state).ColumnEdit = repoleldguarstate
                 End If
 
             Case Modes.addresscityroom
@@ -569,7 +569,8 @@ Partial Public Class frmNomineeDetails
                         ' This call passes gCdasDatabase as the second database argument,
                         ' unlike the country lookup. The returned table is bound directly and
                         ' is not disposed here.
-                        .DataSource = modWebService.GetServiceDataTable(SqlStr, modGlobal.gCdslDatabase, modGlobal.gCdasDatabase, modGlobal.gServerNames(0), strError, modGlobal.gEncryptFlag).DefaultView
+                        Dim dtIdProof As DataTable = modWebService.GetServiceDataTable(SqlStr, modGlobal.gCdslDatabase, modGlobal.gCdasDatabase, modGlobal.gServerNames(0), strError, modGlobal.gEncryptFlag)
+                        If dtIdProof IsNot Nothing Then .DataSource = dtIdProof.DefaultView
                         .DisplayMember = "TAB_ID_DESC"
                         ' The cell stores TAB_ID_CODE while the list shows TAB_ID_DESC. Code
                         ' reading the IDPROOF column gets the code, not the description.
