@@ -76,6 +76,8 @@ Partial Public Class frmNomineeDetails
             FrmCommonsearch.Close()
         Catch ex As Exception
             ShowErrorMessage(ex, Nothing)
+        Finally
+            FrmCommonsearch.Dispose()
         End Try
     End Sub
     Private Sub btnFind2_click() Handles Me.NomineeFind
@@ -96,10 +98,11 @@ Partial Public Class frmNomineeDetails
 
             ' Cancelling returns before the delete boxes are cleared, so the previous record's
             ' marks stay as they were.
-            If FrmCommonsearch.pcBrowRetString = String.Empty Then Exit Sub
+            If FrmCommonsearch.pcBrowRetString = String.Empty Then FrmCommonsearch.Dispose() : Exit Sub
 
             Dim clsvalid As New clsValidate
             strsql = objclimst.getnomineedetail(glbPn_BranchCode, 10, FrmCommonsearch.pcBrowRetString, "", glbPn_TradeDate)
+            FrmCommonsearch.Dispose()
             Dim CliResult As String = clsvalid.GetRecord(strsql, glbPn_TradeDate)
             ' An empty lookup keeps the previously loaded client on screen, but the delete boxes
             ' below are cleared anyway.
@@ -213,7 +216,7 @@ Partial Public Class frmNomineeDetails
         Dim strLDPerflPdone = tbLDNominee.Rows(0)("PerflPdone").ToString
         Dim strLDPerupdflstate = tbLDNominee.Rows(0).Item("PerupdflstateD").ToString
         Dim strLDNomineeMinorFlag = tbLDNominee.Rows(0).Item("NomineeMinorFlag").ToString
-        If strLDPerflPdone <> "No" Or strLDPerflPdone <> "NO" And strLDPerupdflstate = 0 And strLDNomineeMinorFlag <> "1" Then
+        If (strLDPerflPdone <> "No" Or strLDPerflPdone <> "NO") And strLDPerupdflstate = 0 And strLDNomineeMinorFlag <> "1" Then
             Dim strail = "Transmit"
             Dim strCapI = "Proceed?"
             Dim strConfirm As Boolean = ConfirmFromPg(strail, strCapI)
