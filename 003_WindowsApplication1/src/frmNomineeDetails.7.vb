@@ -18,7 +18,7 @@ Partial Public Class frmNomineeDetails
     Private Sub ValidateAndTransmit() Handles Me.TransmitClicked
         Try
             Dim PhyTrans As Boolean
-            Dim i As Integer, j As Integer, k As Integer, dolnomineecount As Integer, strConfirm As String
+            Dim i As Decimal, j As Integer, k As Decimal, dolnomineecount As Decimal, strConfirm As String
             PhyTrans = False
             dolnomineecount = 0
             i = 0
@@ -103,10 +103,9 @@ Partial Public Class frmNomineeDetails
             If ntxgptrantype = 1 Or ntxgptrantype = 3 Or ntxgptrantype = 6 Or ntxgptrantype = 7 Or ntxgptrantype = 5 Then
                 For intRow = 0 To grvwldnom.RowCount - 1 Step +1
                     ' Val reads only the leading number of the cell text, so a blank or
-                    ' non-numeric ratio adds 0 and "25%" adds 25. CInt rounds the running total on
-                    ' every row using banker's rounding. Rows of 33.5 and 33.5 give CInt(33.5) =
-                    ' 34 and then CInt(67.5) = 68, not 67.
-                    dolnomineecount = CInt(Val(grvwldnom.GetRowCellValue(intRow, "New Ratio").ToString().Trim()) + dolnomineecount)
+                    ' non-numeric ratio adds 0 and "25%" adds 25. The running total keeps the
+                    ' fractional part of every row.
+                    dolnomineecount = CDec(Val(grvwldnom.GetRowCellValue(intRow, "New Ratio").ToString().Trim())) + dolnomineecount
                     If grvwldnom.GetRowCellValue(intRow, "Category").ToString().Trim() <> "" And grvwldnom.GetRowCellValue(intRow, "New Ratio").ToString().Trim() = "" Then
                         XtraMessageBox.Show("Pl provide the ratio of the nominee :" & _
                                                 grvwldnom.GetRowCellValue(intRow, "Nominee Name").ToString().Trim(), "Nominee Ratio")
@@ -114,12 +113,15 @@ Partial Public Class frmNomineeDetails
                 Next
                 If ctxtldnomineename.Text.Trim() <> "" And ctxtldnomsharepercentage.Text.Trim() = "" Then
                     Dim daiy As DialogResult = XtraMessageBox.Show("Pl provide the ratio of the Nominee", "Nominee Ratio")
+                    Exit Sub
                 End If
                 If ctxtldshnomname.Text.Trim() <> "" And ctxtldshnomsharepercentage.Text.Trim() = "" Then
                     Dim daled As DialogResult = XtraMessageBox.Show("Pl provide the ratio of the Nominee", "Nominee Ratio")
+                    Exit Sub
                 End If
                 If ctxtldthnomname.Text.Trim() <> "" And ctxtldthnomsharepercentage.Text.Trim() = "" Then
                     Dim daled As DialogResult = XtraMessageBox.Show("Pl provide the ratio of the Nominee", "Nominee Ratio")
+                    Exit Sub
                 End If
                 ' The total is checked only when a nominee name is filled or the grid ratios add
                 ' up to something other than zero. A request with no nominees at all skips it.
@@ -136,10 +138,10 @@ Partial Public Class frmNomineeDetails
                     End If
                 End If
             End If
-            ' NSDL grid ratios are summed and rounded the same way as in the LD grid above.
+            ' NSDL grid ratios are summed the same way as in the LD grid above.
             If ntxgptrantype = 4 Or ntxgptrantype = 5 Then
                 For intRow = 0 To grvwnsdlnom.RowCount - 1 Step +1
-                    k = CInt(Val(grvwnsdlnom.GetRowCellValue(intRow, "New Ratio").ToString().Trim()) + k)
+                    k = CDec(Val(grvwnsdlnom.GetRowCellValue(intRow, "New Ratio").ToString().Trim())) + k
                     If grvwnsdlnom.GetRowCellValue(intRow, "Category").ToString().Trim() <> "" And grvwnsdlnom.GetRowCellValue(intRow, "New Ratio").ToString() = "" Then
                         Dim dapdry As DialogResult = XtraMessageBox.Show("Pl provide the ratio of the nominee :" & grvwnsdlnom.GetRowCellValue(intRow, "Nominee Name").ToString().Trim(), "Nominee Ratio")
                     End If
@@ -309,7 +311,7 @@ Partial Public Class frmNomineeDetails
                     If grvwcdslnominee.GetRowCellValue(intRow, "Input Chk").ToString().Trim() = "" Then
                         Dim russ As DialogResult = XtraMessageBox.Show("Pl check the input of the Nominee : " & grvwcdslnominee.GetRowCellValue(intRow, "Nominee Name").ToString().Trim())
                         Exit Sub
-                    ElseIf CBool(grvwcdslnominee.GetRowCellValue(intRow, "First Name") <> "" And grvwcdslnominee.GetRowCellValue(intRow, "Guardian Name").ToString().Trim() = "") Then
+                    ElseIf CBool(grvwcdslnominee.GetRowCellValue(intRow, "Minor").ToString().Trim() = "1" And grvwcdslnominee.GetRowCellValue(intRow, "Guardian Name").ToString().Trim() = "") Then
                         Dim russ As DialogResult = XtraMessageBox.Show("Pl provide the Guardian details of the Nominee : " & grvwcdslnominee.GetRowCellValue(intRow, "Nominee Name").ToString().Trim() & " as the Nominee is a Minor", "CCM")
                         Exit Sub
                     End If
@@ -331,9 +333,9 @@ Partial Public Class frmNomineeDetails
                     Dim russ As DialogResult = XtraMessageBox.Show("Pl provide any one of PAN / Driving Licence / Passport / UID of the First Nominee")
                     Exit Sub
                 End If
-                ' EditValue is read late bound. If the lookup holds Nothing, the Trim call throws
-                ' and the Catch reports the error instead of showing this prompt.
-                If lecdslnomrelation.EditValue.Trim = "" Then
+                ' An EditValue of Nothing is read as an empty string, so an unselected lookup
+                ' shows this prompt.
+                If Convert.ToString(lecdslnomrelation.EditValue).Trim() = "" Then
                     Dim russ As DialogResult = XtraMessageBox.Show("Pl select the Relationship of the First Nominee")
                     lecdslnomrelation.Focus()
                     Exit Sub
@@ -344,7 +346,7 @@ Partial Public Class frmNomineeDetails
                     Dim russ As DialogResult = XtraMessageBox.Show("Pl select the Residual Flag of the First Nominee", "CCM")
                     Exit Sub
                 End If
-                If ctxtcdsl2ndnomfirstname.Text.Trim() <> "" And lecdslshnomresidualflag.EditValue = "True" Then
+                If ctxtcdsl2ndnomfirstname.Text.Trim() <> "" And lecdslshnomresidualflag.EditValue = "" Then
                     Dim russ As DialogResult = XtraMessageBox.Show("Pl select the Residual Flag of the Second Nominee", "CCM")
                     Exit Sub
                 End If
@@ -378,7 +380,7 @@ Partial Public Class frmNomineeDetails
                 End If
                 If ctxtcdsl2ndnomfirstname.Text.Trim() <> "" And lecdslshnomrelation.EditValue = "" Then
                     Dim russ As DialogResult = XtraMessageBox.Show("Pl select the Relationship of the Second Nominee")
-                    lecdslnomrelation.Focus()
+                    lecdslshnomrelation.Focus()
                     Exit Sub
                 End If
                 If ctxtcdsl2ndnomfirstname.Text.Trim() <> "" And lecdslnomresidualflag.Text = "" Then
@@ -419,19 +421,22 @@ Partial Public Class frmNomineeDetails
                     ' example, 40 + 35 + 25 with an empty grid passes.
                     If ctxtcdslnomperofshares.Text.Trim() <> "" Or ctxtcdslshnomperofshares.Text.Trim() <> "" Or ctxtcdslthnomperofshares.Text.Trim() <> "" Then
                         For intRow = 0 To grvwcdslnominee.RowCount - 1
-                            i = CInt(Val(grvwcdslnominee.GetRowCellValue(intRow, "New Ratio").ToString().Trim()) + i)
+                            i = CDec(Val(grvwcdslnominee.GetRowCellValue(intRow, "New Ratio").ToString().Trim())) + i
                             If grvwcdslnominee.GetRowCellValue(intRow, "First Name").ToString().Trim() <> "" And grvwcdslnominee.GetRowCellValue(intRow, "New Ratio").ToString().Trim() = "" Then
                                 Dim russ As DialogResult = XtraMessageBox.Show("Pl provide the percentage of shares of the nominee :" & grvwcdslnominee.GetRowCellValue(intRow, "Nominee Name").ToString().Trim(), "Nominee Ratio")
                             End If
                         Next
                         If ctxtcdslnomineefirstname.Text.Trim() <> "" And ctxtcdslnomperofshares.Text.Trim() = "" Then
                             Dim russ As DialogResult = XtraMessageBox.Show("Pl provide the percentage of shares of the First Nominee", "Nominee Ratio")
+                            Exit Sub
                         End If
                         If ctxtcdsl2ndnomfirstname.Text.Trim() <> "" And ctxtcdslshnomperofshares.Text.Trim() = "" Then
                             XtraMessageBox.Show("Pl provide the percentage of shares of the Second Nominee", "Nominee Ratio")
+                            Exit Sub
                         End If
                         If ctxtcdsl3rdnomfirstname.Text.Trim() <> "" And ctxtcdslthnomperofshares.Text.Trim() = "" Then
                             Dim russ As DialogResult = XtraMessageBox.Show("Pl provide the percentage of shares of the Third Nominee", "Nominee Ratio")
+                            Exit Sub
                         End If
                         If (Val(ctxtcdslnomperofshares.Text.Trim()) + Val(ctxtcdslshnomperofshares.Text.Trim()) + Val(ctxtcdslthnomperofshares.Text.Trim()) + Val(i) > 100) Then
                             Dim russ As DialogResult = XtraMessageBox.Show("Total percentage of shares of the Nominees exceeds 100%", "CCM")
@@ -503,6 +508,7 @@ Partial Public Class frmNomineeDetails
                     End If
                     If grvwnsdlnom.GetRowCellValue(intRow, "Minor").ToString().Trim() = "1" And grvwnsdlnom.GetRowCellValue(intRow, "Category").ToString().Trim() = "" Then
                         Dim russ As DialogResult = XtraMessageBox.Show("Pl provide the Guardian Category of the minor Nominee : " & grvwnsdlnom.GetRowCellValue(intRow, "Nominee Name").ToString().Trim() & " (NSDL)")
+                        Exit Sub
                     End If
 
                 Next
