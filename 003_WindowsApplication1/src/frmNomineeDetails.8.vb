@@ -130,7 +130,7 @@ Partial Public Class frmNomineeDetails
                             If dtups.Rows.Count > 0 Then
                                 folio = dtups.Rows(0)("folio")
                                 nomineekey = dtups.Rows(0)("nomineekey")
-                                If SaveRecord(folio) = False Then
+                                If SaveRecord(nomineekey) = False Then
                                     Exit Sub
                                 End If
                             End If
