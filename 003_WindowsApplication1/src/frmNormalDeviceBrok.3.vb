@@ -51,6 +51,7 @@ Partial Public Class frmNormalDeviceBrok
 
     Public Overrides Sub FocusRowChanged(e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Dim drFocused As DataRow = Me.grVWAllData.GetFocusedDataRow()
+        If drFocused Is Nothing Then Return
         Dim lcFocusedFirmNo As String = drFocused.Item("FIRM_NO").ToString()
         Dim lcBrokCode As String = drFocused.Item("ENTITY_CODE").ToString()
         ' Filters on the focused row's firm number and looks up its brokerage code within that
