@@ -268,8 +268,8 @@ Partial Public Class frmNormalDeviceBrok
         If psCCMSystemInfo.csSQLWithORAAP = "ORA" Then
 
             mcQuery = CommonCryptoEngine.DecryptSql(mcQuery, "YOUR_SQL_DECRYPT_KEY")
-            Dim SplitArr As String() = Split(mcQuery, "FROM")
-            mcQuery = "select SLAB_ROW_ID," & SplitArr(0)
+            Dim SplitArr As String() = Split(mcQuery, "select", 2, CompareMethod.Text)
+            mcQuery = "select SLAB_ROW_ID," & SplitArr(SplitArr.Length - 1)
         End If
 
         Dim moSearch As New frmCommonSearch
@@ -280,7 +280,7 @@ Partial Public Class frmNormalDeviceBrok
             .Height = 348
             .Width = 1000
             .SearchSQL = mcQuery
-            If psCCMSystemInfo.CoBrCode = "ORA" Then
+            If psCCMSystemInfo.csSQLWithORAAP = "ORA" Then
 
                 .SearchFiledsList = "SLAB_ROW_ID~MakerBrokerExchangeCode~MakerBrokerExchangeName"
             Else
