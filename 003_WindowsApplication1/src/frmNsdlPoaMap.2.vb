@@ -99,7 +99,8 @@ Partial Public Class frmNsdlPoaMap
                 Else
                     mnav.Visible = True
                 End If
-                mnav.imageIndex = mnav.Caption
+                Dim imgIdx As Integer
+                If Integer.TryParse(CStr(mnav.Caption), imgIdx) Then mnav.imageIndex = imgIdx
 
             Next
 
