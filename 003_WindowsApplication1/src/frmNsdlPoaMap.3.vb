@@ -25,8 +25,8 @@ Partial Public Class frmNsdlPoaMap
                 Select Case e.Button.ButtonType.ToString
                     Case "First" : i = 0
                     Case "Last" : i = dtDisplay.Rows.Count - 1
-                    Case "Prev" : i = i + 1
-                    Case "Next" : i = i - 1
+                    Case "Prev" : i = i - 1
+                    Case "Next" : i = i + 1
                 End Select
                 If i >= 0 And i <= dtDisplay.Rows.Count - 1 Then
                     LoadDataCollection(dtDisplay.Rows(i).Item(0).ToString)
@@ -110,7 +110,7 @@ Partial Public Class frmNsdlPoaMap
             sSqlCmd = sSqlCmd & ",isnull(a.biometricid,'')"
             sSqlCmd = sSqlCmd & ",isnull(a.reactivate,''),   " & _
                         "isnull(a.sb_cda_address,''), case when SBD_STATUS = 'B' then 'Blocked' else (case when SBD_STATUS = 'Z' then 'Closed' else 'Opened' end) end as SBD_STATUS, " & _
-                        "sbd_createdby + ' ' +   replace(convert(varchar(11),   a.sbd_createddt, 6), ' ', '-') + ' ' +    " & _
+                        "sbd_createdby + ' ' +   replace(convert(varchar(11),   a.sbd_createdt, 6), ' ', '-') + ' ' +    " & _
                         "fun_convertTo12HrsTime(sbd_createdt) as SbdCreated, " & _
                         "case when isnull(sbd_Modifiedt, '') = '' then '' else isnull(sbd_Modifiedby, '') + ' ' +" & _
                         "replace(convert(varchar(11), isnull(a.sbd_Modifiedt, ''), 6), ' ', '-') + '     ' + " & _
