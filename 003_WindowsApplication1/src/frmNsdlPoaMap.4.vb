@@ -47,13 +47,14 @@ Partial Public Class frmNsdlPoaMap
     Private Sub ctxtClientCode_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ctxtClientCode.KeyDown _
                                     , ctxtSecondHolderName.KeyDown, ctxtThirdHolderName.KeyDown
         Try
-            Dim frmcomsearch As New frmCommonSearch
+            Dim frmcomsearch As frmCommonSearch = Nothing
             ' Search and help keys do nothing unless the form is in an edit mode.
             If pcEdit = "" Then
                 Exit Sub
             End If
             If e.KeyCode = Keys.F2 Then
                 pcCommonSrcGBLActive = "Client Code"
+                frmcomsearch = New frmCommonSearch
                 Dim dlgResult As DialogResult = frmcomsearch.ShowDialog(Me)
                 ' The global search context is cleared after the dialog closes so later searches
                 ' do not inherit it.
@@ -66,6 +67,7 @@ Partial Public Class frmNsdlPoaMap
                     Me.ctxtClientCode.Text = cArray(0).ToString.ToString.Trim
                     Me.ctxtClientName.Text = cArray(2).ToString.ToString.Trim
                 End If
+                frmcomsearch.Dispose()
             ElseIf e.KeyCode = Keys.F1 Then
                 Dim oVal As Object = sender.Tag
                 If oVal = "TST" Then
@@ -107,9 +109,8 @@ Partial Public Class frmNsdlPoaMap
                         ValidClientBranchCode = False
                     Else
                         ' Keeps the first 25 characters of the account number. A shorter result
-                        ' throws here, and the Catch leaves the function returning its default
-                        ' False.
-                        cPRCTMID = cReturn.ToString.Substring(0, 25)
+                        ' is kept whole.
+                        cPRCTMID = cReturn.ToString.Substring(0, Math.Min(25, cReturn.Length))
                         ValidClientBranchCode = True
                     End If
             End Select
@@ -132,7 +133,7 @@ Partial Public Class frmNsdlPoaMap
 
             ' Encoding.Default is the machine's ANSI code page, so characters outside it are not
             ' kept as typed.
-            Dim objWriter As New System.IO.StreamWriter(pcTamFileName, False, System.Text.Encoding.Default)
+            Using objWriter As New System.IO.StreamWriter(pcTamFileName, False, System.Text.Encoding.Default)
 
             For i As Int32 = 0 To grVwAuthSign.RowCount - 1
 
@@ -152,6 +153,7 @@ Partial Public Class frmNsdlPoaMap
             ' A blank line is always written after the last row, even when no rows qualified.
             objWriter.WriteLine("")
             objWriter.Close()
+            End Using
 
         Catch ex As Exception
             AppExceptionHandler(ex, Me)
