@@ -147,6 +147,7 @@ Partial Public Class frmNsdlPoaMap
             End If
 
         Catch ex As Exception
+            WaitForm.Instance("Done", Nothing) = False
             ShowExceptionMessage(ex, Me)
         End Try
     End Sub
