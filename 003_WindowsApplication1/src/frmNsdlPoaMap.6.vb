@@ -14,7 +14,7 @@ Try
             Dim BCFLocCode As String = ""
             Dim dtbl As New DataTable
 
-            Dim objfrm1 As New frmCommonSearch
+            Using objfrm1 As New frmCommonSearch
             ' Set before ShowDialog, since the search form runs and closes inside that blocking
             ' call.
             gblFindWhat = objfrm1.cFINDCLIENT
@@ -31,6 +31,7 @@ Try
                 LoadClientDetails(gblFind_BoId)
                 ViewDpScancopyData(gblFind_BoId)
             End If
+            End Using
 
 
         Catch ex As Exception
