@@ -283,7 +283,7 @@ Public Class frmNsdlPoaMap
             lcstr = lcstr & " Select Decode(tblNsdlclpoa.cHolderflag,'F','01-First Holder','S','02-Second Holder','T','03-Third Holder') as CHOLDERFLAG, "
             lcstr = lcstr & " Decode(tblNsdlclpoa.cAdddelflag,'A','Addition', 'D', 'Deletion') as CADDDELFLAG, decode(tblNsdlclpoa.cPoatype, 'I', 'Individual', 'C', 'Corporate') as CPOATYPE, "
             lcstr = lcstr & " tblNsdlclpoa.cPoaid as CPOAID,tblNsdlpoa.cPoaname as CPOANAME,to_char(nvl(tblNsdlclpoa.dCreationdate, ''), 'dd/mm/yyyy') as DCREATIONDATE, "
-            lcstr = lcstr & " to_char(nvl(tblNsdlclpoa.dDeactivationdate, ''),'dd/mm/yyyy hh:mm:ss') as DDEACTIVATIONDATE, "
+            lcstr = lcstr & " to_char(nvl(tblNsdlclpoa.dDeactivationdate, ''),'dd/mm/yyyy hh24:mi:ss') as DDEACTIVATIONDATE, "
             lcstr = lcstr & " decode(nvl(tblNsdlclpoa.cHolderflag, ' '), ' ', ' ', 'M') as CMODFLG From tblNsdlclpoa tblNsdlclpoa, tblNsdlpoa tblNsdlpoa "
             lcstr = lcstr & " Where tblNsdlclpoa.nCommonclientnumber =  " & LnCommonclientNumber & " and tblNsdlclpoa.cPoatype =  tblNsdlpoa.cPoaidtype(+) "
             ' This filter on the outer-joined tblNsdlpoa drops clients' rows that have no matching
@@ -483,7 +483,7 @@ Public Class frmNsdlPoaMap
                             ' Option Compare Text at the top of the file makes these string
                             ' comparisons case-insensitive. The focused row's values are trimmed
                             ' but the other rows' values are not.
-                            If grVwAuthSign.GetRowCellValue(ind, "CPOAID").ToString = lccpoacode And grVwAuthSign.GetRowCellValue(ind, "CHOLDERFLAG").ToString = lccholder And grVwAuthSign.GetRowCellValue(ind, "CPOATYPE").ToString = lccpoatype Then
+                            If grVwAuthSign.GetRowCellValue(ind, "CPOAID").ToString = lccpoacode And Microsoft.VisualBasic.Left(grVwAuthSign.GetRowCellValue(ind, "CHOLDERFLAG").ToString, 2) = Microsoft.VisualBasic.Left(lccholder, 2) And grVwAuthSign.GetRowCellValue(ind, "CPOATYPE").ToString = lccpoatype Then
 
                                 XtraMessageBox.Show("Selected POA ID is already assigned to same holder", "ZENSATRO - " & Me.Text)
 
@@ -772,6 +772,7 @@ Public Class frmNsdlPoaMap
             End If
             If moDataTable.Rows.Count > 0 Then
                 mCucat = "U"
+                SetRepoGridLookupEdit("repolensdlholder")
                 moLdcommFunc.LD_EnableChange(Me, True)
                 moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Edit")
                 For Each tlbitem In brMainMenu.Items
@@ -955,6 +956,7 @@ Public Class frmNsdlPoaMap
                 ' mode.
                 If Not Ftptransfer(gcLocalOutPutFolder, lfileNSDLPOA1) Then
 
+                    WaitForm.Instance("Loading...") = False
                     Exit Sub
 
                 End If
@@ -1004,6 +1006,7 @@ Public Class frmNsdlPoaMap
                 ' that client rather than the first one.
                 If Not mnCommonClientnumber.ToString = "" Then
                     DisplayRecords(mnCommonClientnumber)
+                    FillGrid(mnCommonClientnumber)
                 Else
                     DisplayRecords(moDataTable.Rows(0)(0))
                     FillGrid(moDataTable.Rows(0)(0))
