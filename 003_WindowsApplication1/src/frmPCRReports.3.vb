@@ -126,19 +126,19 @@ Partial Public Class frmPCRReports
             ' max() runs on the stored date before to_char, so the latest punch wins. The result
             ' is text, so the grid sorts and filters these columns as strings, and DD-MM-YYYY text
             ' does not sort by date.
-            strSQL = strSQL & " to_char(max(tblauditPunched.dmoddate),'DD-MM-YYYY HH:MM:SS am') as ""PunchedDate"","
-            strSQL = strSQL & " to_char(max(tblauditDispatched.dmoddate),'DD-MM-YYYY HH:MM:SS am') as ""DispatchedDate"","
+            strSQL = strSQL & " to_char(max(tblauditPunched.dmoddate),'DD-MM-YYYY HH:MI:SS am') as ""PunchedDate"","
+            strSQL = strSQL & " to_char(max(tblauditDispatched.dmoddate),'DD-MM-YYYY HH:MI:SS am') as ""DispatchedDate"","
 
-            strSQL = strSQL & " to_char(max(tblauditVerified.dmoddate),'DD-MM-YYYY HH:MM:SS am') as ""VerifiedDate"","
+            strSQL = strSQL & " to_char(max(tblauditVerified.dmoddate),'DD-MM-YYYY HH:MI:SS am') as ""VerifiedDate"","
 
             strSQL = strSQL & " tblauditVerified.cusername as ""VerifiedByCode"", "
             strSQL = strSQL & " tblemployeeVerified.empname as ""VerifiedByName"", "
 
             strSQL = strSQL & " tblauditreject.newcrejectionreason as ""RejectionReason"", "
-            strSQL = strSQL & " to_char(max(tblauditreject.dmoddate),'DD-MM-YYYY HH:MM:SS am') as ""RejectedDate"","
+            strSQL = strSQL & " to_char(max(tblauditreject.dmoddate),'DD-MM-YYYY HH:MI:SS am') as ""RejectedDate"","
             strSQL = strSQL & " tblemployeeReject.empname as ""RejectedByName"", "
 
-            strSQL = strSQL & " to_char(max(tblauditUpdated.dmoddate),'DD-MM-YYYY HH:MM:SS am') as ""UpdatedDate"","
+            strSQL = strSQL & " to_char(max(tblauditUpdated.dmoddate),'DD-MM-YYYY HH:MI:SS am') as ""UpdatedDate"","
             strSQL = strSQL & " tblauditUpdated.cusername as ""UpdatedByCode"", "
             strSQL = strSQL & " tblemployeeUpdated.empname as ""UpdatedByName"", "
 
@@ -303,13 +303,13 @@ Partial Public Class frmPCRReports
             strSQL = strSQL & " tblclupdate.CDPNOMINATIONFLAG, "
             strSQL = strSQL & " tblclupdate.cauthorisationchangeflag "
 
-            strSQL = strSQL & " order by ntrannumber"
+            strSQL = strSQL & " order by tblclupdate.ntrannumber"
 
             objDT = GetDataTable(strSQL)
 
             grConMIS.DataSource = objDT
             grvwMIS.OptionsView.ShowIndicator = False
-            SetGridFeatures(grvwAuditTrail)
+            SetGridFeatures(grvwMIS)
 
             ' Cell selection lets users mark a block of cells. Together with the header setting in
             ' the Shown handler, copying gives values only.
@@ -468,7 +468,7 @@ Partial Public Class frmPCRReports
 #Region "Searching pcr request"
     Private Sub ctxtPCRNo_KeyDown(sender As Object, e As KeyEventArgs)
         If e.KeyCode = Keys.F2 Then
-            Dim objCommonSearch As New frmCommonSearch
+            Using objCommonSearch As New frmCommonSearch
             Dim strSQL As String = ""
             Dim aryFields() As String
             strSQL = ""
@@ -495,6 +495,7 @@ Partial Public Class frmPCRReports
 
                 ctxtPCRNo.Text = aryFields(0).ToString.Trim
             End With
+            End Using
 
         End If
     End Sub
@@ -504,7 +505,7 @@ Partial Public Class frmPCRReports
     ''' </summary>
     Private Sub ctxtPCRNoMIS_KeyDown(sender As Object, e As KeyEventArgs)
         If e.KeyCode = Keys.F2 Then
-            Dim objCommonSearch As New frmCommonSearch
+            Using objCommonSearch As New frmCommonSearch
             Dim strSQL As String = ""
             Dim aryFields() As String
             strSQL = ""
@@ -527,6 +528,7 @@ Partial Public Class frmPCRReports
 
                 ctxtPCRNoMIS.Text = aryFields(0).ToString.Trim
             End With
+            End Using
 
         End If
     End Sub
@@ -568,6 +570,7 @@ Partial Public Class frmPCRReports
                     If grvwMIS.RowCount > 60000 Then
                         Dim saveFileName = ""
                         saveFileName = ShowSaveFileDialog("MIS REPORT")
+                        If saveFileName = "" Then Exit Sub
                         convertgridtocsv(grvwMIS, saveFileName, "~")
                         XtraMessageBox.Show(Me, "File Save Sucessfully ", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
                     Else
