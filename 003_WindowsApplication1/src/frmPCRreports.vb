@@ -320,7 +320,7 @@ Public Class frmPCRReports
 
     Private Sub ctxtPCRNo_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ctxtPCRNo.KeyDown
         If e.KeyCode = Keys.F2 Then
-            Dim frmCS As New frmCommonSearch
+            Using frmCS As New frmCommonSearch
             Dim sValue As String
             Dim sResult() As String
             Dim sSearchSql As String = ""
@@ -344,11 +344,12 @@ Public Class frmPCRReports
 
 
             End With
+            End Using
         End If
     End Sub
     Private Sub ctxtPCRNoMIS_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ctxtPCRNoMIS.KeyDown
         If e.KeyCode = Keys.F2 Then
-            Dim frmCS As New frmCommonSearch
+            Using frmCS As New frmCommonSearch
             Dim sValue As String
             Dim sResult() As String
             Dim sSearchSql As String = ""
@@ -372,6 +373,7 @@ Public Class frmPCRReports
 
 
             End With
+            End Using
         End If
     End Sub
 
@@ -404,6 +406,7 @@ Public Class frmPCRReports
                         Dim fname As String = ""
 
                         fname = cbSaveFile("MIS")
+                        If fname = "" Then Exit Sub
                         Dim retVal As Boolean = Export(grvwMIS, fname, "Excel")
                         Dim DlgResult As DialogResult = XtraMessageBox.Show(Me, ResourcesManager.ExportToExcelMsg, ResourcesManager.ExportToExcelMsgCap + Me.Text, MessageBoxButtons.OK)
                     Else
