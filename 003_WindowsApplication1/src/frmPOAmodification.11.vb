@@ -13,6 +13,7 @@ Partial Public Class frmPOAmodification
     Dim cdslpoadeclarationdate As String
 
     Private Sub btnTransmitInLD_Click(sender As Object, e As EventArgs) Handles btnTransmitInLD.Click
+        Dim bWaitShown As Boolean = False
         Try
 
 
@@ -32,6 +33,7 @@ Partial Public Class frmPOAmodification
                     Case DialogResult.Yes
 
                         WaitForm.Instance("Please Wait...", Me) = True
+                        bWaitShown = True
 
                         ' The first entry is the action name. Each later entry is a name=' prefix
                         ' followed by its value, and the maker datetime is sent with no value.
@@ -53,6 +55,7 @@ Partial Public Class frmPOAmodification
                         sResult = CStr(Util.CallSP(LSOnlineService.cdslpoamodification, param, clsCommon.sOnlineUserId, clsCommon.sOnlineKey, clsCommon.arrOnlineUrl(0), 1))
 
                         WaitForm.Instance("Close", Nothing) = False
+                        bWaitShown = False
                         ' The first two characters of the reply are a status code: "55" means
                         ' success and the rest is a message. A reply shorter than two characters
                         ' makes Substring throw, and the Catch handles it.
@@ -80,6 +83,7 @@ Partial Public Class frmPOAmodification
             End If
 
         Catch ex As Exception
+            If bWaitShown Then WaitForm.Instance("Close", Nothing) = False
             clsCommon.HandleError(ex, Nothing)
         End Try
     End Sub
