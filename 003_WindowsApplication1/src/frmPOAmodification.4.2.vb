@@ -109,16 +109,16 @@ Partial Public Class frmPOAmodification
 
     Private Sub frmPOAmodification_frmSave() Handles Me.frmSave
         Dim ties As String
+        Dim swritefile As IO.StreamWriter = Nothing
         Try
             Dim lctextfilename As String = ""
             Dim lcfilename As String
             ' The time-stamped name is kept twice: with a leading backslash so it can be appended
             ' to the local output folder, and bare in mfileCDSLBoPOA for the FTP transfer and the
             ' icfilename1 parameter.
-            ltmstring = Format(Now, "HHMMssss") & ".csv"
+            ltmstring = Format(Now, "HHmmssss") & ".csv"
             lctextfilename = "\Cdslbopoa" & ltmstring
             mfileCDSLBoPOA = "Cdslbopoa" & ltmstring
-            Dim swritefile As IO.StreamWriter
 
             lcfilename = gcLocalOutPutFolder & lctextfilename
             swritefile = New System.IO.StreamWriter(lcfilename, False, System.Text.Encoding.Default)
@@ -228,6 +228,7 @@ Partial Public Class frmPOAmodification
                 refreshForm()
             End If
         Catch lexcp As Exception
+            If swritefile IsNot Nothing Then swritefile.Close()
             CatchOperations(lexcp, Me)
         End Try
     End Sub
