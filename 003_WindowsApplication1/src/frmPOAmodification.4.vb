@@ -59,6 +59,7 @@ Partial Public Class frmPOAmodification
             ' the user answers Yes to its prompt.
             If Not pblSaveOkay Then
                 e.Cancel = True
+                Exit Sub
             End If
             ReleaseResources()
             grConcdslholder.DataSource = Nothing
@@ -107,6 +108,8 @@ Partial Public Class frmPOAmodification
             btnTransmitInLD.Enabled = False
         Catch ex As Exception
             HandleError(ex, Me)
+        Finally
+            objBrowse.Dispose()
         End Try
     End Sub
 
@@ -146,6 +149,8 @@ Partial Public Class frmPOAmodification
             End With
         Catch ex As Exception
             HandleError(ex, Nothing)
+        Finally
+            objSearch.Dispose()
         End Try
     End Sub
 
@@ -255,6 +260,7 @@ Partial Public Class frmPOAmodification
             LoadPOADetails(cclientcode)
             WaitForm.Instance("", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("", Nothing) = False
             HandleError(ex, Me)
         End Try
     End Sub
