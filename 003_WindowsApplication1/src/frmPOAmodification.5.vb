@@ -64,11 +64,12 @@ Partial Public Class frmPOAmodification
             ' Otherwise the message shows 0.
             If Regex.IsMatch(objException.StackTrace, "line [0-9]*", RegexOptions.None, TimeSpan.FromSeconds(1)) = True Then
                 If Val(Regex.Match(objException.StackTrace, "line [0-9]*", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    l_nIndex = objException.StackTrace.Substring(Regex.Match(objException.StackTrace, "line [0-9]*", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    l_nIndex = CInt(Val(Regex.Match(objException.StackTrace, "line [0-9]*", RegexOptions.None, TimeSpan.FromSeconds(1)).Value.Substring(5)))
                 End If
             End If
             XtraMessageBox.Show(Me, "An error occured! Please report the problem to your software supplier immediately. " + vbCrLf + vbCrLf + "Message - " + objException.Message() + " Module Name - " + System.Reflection.MethodBase.GetCurrentMethod.Name + " Line No " & l_nIndex, "POA Law Clear CCMS")
         Finally
+            If l_objQuickSearchForm IsNot Nothing Then l_objQuickSearchForm.Dispose()
 
         End Try
     End Sub
@@ -79,6 +80,7 @@ Partial Public Class frmPOAmodification
         Dim mresult As String
         Dim l_arrparameters As ArrayList
         Dim l_arrvalues As ArrayList
+        Dim objwrite As System.IO.StreamWriter = Nothing
         Try
             mclivefilepath = ""
             ' The name has one-second resolution, so two sends within the same second reuse the
@@ -88,7 +90,7 @@ Partial Public Class frmPOAmodification
             mcdestinationfilepath = "MWD/MWDread_" & mcdateedit
             ' gcLocalDrive is joined to the name without a separator, so it must already end with
             ' one.
-            Dim objwrite As New System.IO.StreamWriter(gcLocalDrive & mclivefilepath, False, System.Text.Encoding.Default)
+            objwrite = New System.IO.StreamWriter(gcLocalDrive & mclivefilepath, False, System.Text.Encoding.Default)
             ' This commits the cell being edited, so the loop reads the value just typed rather
             ' than the previous one.
             grvwcdslmasterpoa.CloseEditor()
@@ -208,11 +210,12 @@ Partial Public Class frmPOAmodification
             Dim lnIndex As Integer
             If Regex.IsMatch(objException.StackTrace, "line [0-9]*", RegexOptions.None, TimeSpan.FromSeconds(1)) = True Then
                 If Val(Regex.Match(objException.StackTrace, "line [0-9]*", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    lnIndex = objException.StackTrace.Substring(Regex.Match(objException.StackTrace, "line [0-9]*", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    lnIndex = CInt(Val(Regex.Match(objException.StackTrace, "line [0-9]*", RegexOptions.None, TimeSpan.FromSeconds(1)).Value.Substring(5)))
                 End If
             End If
             Dim dlgResult As System.Windows.Forms.DialogResult = XtraMessageBox.Show(Me, "An error occured! Please report the problem to your software supplier immediately. " + vbCrLf + vbCrLf + "Message - " + objException.Message() + " Module Name - " + System.Reflection.MethodBase.GetCurrentMethod.Name + " Line No " & lnIndex, "POA Law Clear CCMS")
         Finally
+            If objwrite IsNot Nothing Then objwrite.Close()
 
         End Try
 
