@@ -54,7 +54,7 @@ Partial Public Class frmPOAmodification
             btnTransmitInLD.Enabled = False
         Catch ex As Exception
             Dim STACKFRAME As Integer
-            If Regex.IsMatch(ex.StackTrace, "Line\s*\d+", RegexOptions.None, TimeSpan.FromSeconds(1)) Then If Val(Regex.Match(ex.StackTrace, "Line\s*\d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then STACKFRAME = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "Line\s*\d+", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+            If Regex.IsMatch(ex.StackTrace, "Line\s*\d+", RegexOptions.IgnoreCase, TimeSpan.FromSeconds(1)) Then STACKFRAME = CInt(Regex.Match(ex.StackTrace, "Line\s*(\d+)", RegexOptions.IgnoreCase, TimeSpan.FromSeconds(1)).Groups(1).Value)
             Dim cmbResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Ooops! Something unexpected happened." & vbNewLine & vbNewLine & ex.Message & vbNewLine & vbNewLine & "Error Number: " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbNewLine & vbNewLine & "Line:" & STACKFRAME, "Error")
         End Try
     End Sub
