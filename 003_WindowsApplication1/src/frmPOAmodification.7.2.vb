@@ -27,7 +27,7 @@ Partial Public Class frmPOAmodification
                         lcstr = lcstr & " RTRIM(TBLCDSLCLSTHOLDER.CSHLASTNAME) as CCLIENTNAME "
                         lcstr = lcstr & " FROM TBLCDSLCLSTHOLDER"
                         lcstr = lcstr & " WHERE TBLCDSLCLSTHOLDER.NCOMMONCLIENTNUMBER = '" & mncomclnumber & "' "
-                        lcstr = lcstr & " AND (TBLCDSLCLSTHOLDER.CSHFIRSTNAME IS NOT NULL OR TBLCDSLCLSTHOLDER.CSHFIRSTNAME != ' ')  "
+                        lcstr = lcstr & " AND (TBLCDSLCLSTHOLDER.CSHFIRSTNAME IS NOT NULL AND TBLCDSLCLSTHOLDER.CSHFIRSTNAME != ' ')  "
                         rowTable = LD_DataTable(lcstr, gcUserId, gcUserPass, gcDataString(0), lcerrmsg)
                         If rowTable IsNot Nothing Then
                             If rowTable.Rows.Count > 0 Then
@@ -38,10 +38,11 @@ Partial Public Class frmPOAmodification
 
                         lcstr = ""
                         lcstr = lcstr & " SELECT  RTRIM(TBLCDSLCLSTHOLDER.CTHFIRSTNAME) || ' ' || RTRIM(TBLCDSLCLSTHOLDER.CTHMIDDLENAME) || ' ' ||"
-                        lcstr = lcstr & " RTRIM(TBLCDSLCLSTHOLDER.CTHLASTNAME) as CCLIENTNAME,"
+                        lcstr = lcstr & " RTRIM(TBLCDSLCLSTHOLDER.CTHLASTNAME) as CCLIENTNAME "
                         lcstr = lcstr & "  FROM TBLCDSLCLSTHOLDER"
                         lcstr = lcstr & "  WHERE TBLCDSLCLSTHOLDER.NCOMMONCLIENTNUMBER = '" & mncomclnumber & "' "
-                        lcstr = lcstr & " AND (TBLCDSLCLSTHOLDER.CTHFIRSTNAME IS NOT NULL OR TBLCDSLCLSTHOLDER.CTHFIRSTNAME != ' ')"
+                        lcstr = lcstr & " AND (TBLCDSLCLSTHOLDER.CTHFIRSTNAME IS NOT NULL AND TBLCDSLCLSTHOLDER.CTHFIRSTNAME != ' ')"
+                        rowTable = LD_DataTable(lcstr, gcUserId, gcUserPass, gcDataString(0), lcerrmsg)
 
                         If rowTable IsNot Nothing Then
                             If rowTable.Rows.Count > 0 Then
@@ -145,8 +146,9 @@ Partial Public Class frmPOAmodification
                             If lcposition <> .FocusedRowHandle Then
                                 If Me.grvwcdslmasterpoa.GetRowCellValue(lcposition, "CMASTERPOAID").ToString = MASTERPOAID And Me.grvwcdslmasterpoa.GetRowCellValue(lcposition, "CPOASTATUS").ToString = "N" Then
                                     XtraMessageBox.Show("Selected Master POA ID is already assigned to same holder", "ZENSATRO -  Cdsl POA validation")
+                                    Dim lnfocusrow As Integer = .FocusedRowHandle
                                     .UpdateCurrentRow()
-                                    .FocusedRowHandle = .RowCount - 1
+                                    .FocusedRowHandle = lnfocusrow
                                     .SetRowCellValue(.FocusedRowHandle, "CMASTERPOAID", " ")
                                     .SetRowCellValue(.FocusedRowHandle, "CPOAID", lcpoaid)
                                     .SetRowCellValue(.FocusedRowHandle, "CPOATOOPERATEACCOUNT", " ")
@@ -191,7 +193,9 @@ Partial Public Class frmPOAmodification
                         .FocusedColumn = e.PrevFocusedColumn
                         Exit Sub
                     End If
-                    Me.ddpcdslpoaeffectivefrom.Text = Me.grvwcdslmasterpoa.GetRowCellValue(0, "DEFFECTIVEFROMDATE")
+                    If .FocusedRowHandle = 0 Then
+                        Me.ddpcdslpoaeffectivefrom.Text = Me.grvwcdslmasterpoa.GetRowCellValue(0, "DEFFECTIVEFROMDATE")
+                    End If
                 End If
             End With
         Catch ex As Exception
