@@ -181,9 +181,9 @@ Partial Public Class frmPOAmodification
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "68461", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "68461", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
                     ' The pattern is 5 characters long, so skipping 6 also drops the character
-                    ' right after it. The rest of the stack trace from that point is then
-                    ' converted to Integer.
-                    lnoc = CType(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "68461", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6), Integer)
+                    ' right after it. The leading digits of the stack trace from that point are
+                    ' then converted to Integer.
+                    lnoc = CInt(Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "68461", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6), "^\s*\d{0,9}", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Value))
                 End If
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "67298" + ex.Message + "1099061" + System.Reflection.MethodBase.GetCurrentMethod().Name + "67344" & lnoc, "3656295")
