@@ -122,9 +122,9 @@ Partial Public Class frmPOAmodification
                     End If
                 End If
             End If
-            ' When gCompanyinfo(16) is "0017", this block runs whether or not the id was blank. It
+            ' When gCompanyinfo(16) is "0017" and the id is not blank, this block runs. It
             ' repeats the setup and stamps the dates without the MasterInfo check.
-            If gCompanyinfo(16) = "0017" Then
+            If gCompanyinfo(16) = "0017" AndAlso ctxtcdslpoaid.Text <> "" Then
                 grpcdslpoadetails.Enabled = True
 
                 ctxtcdslsetuppoaid.Text = sender.text
