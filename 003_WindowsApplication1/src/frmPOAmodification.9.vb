@@ -49,7 +49,7 @@ Partial Public Class frmPOAmodification
                         .Columns(0).FieldName = "chk"
                         .Columns(0).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Default
                         ' PopulateGrid3 and SetRepoGridLookupEdit both assign editors to master
-                        ' columns 0 and 4 and holder column 0. Whichever runs last decides which
+                        ' columns 0 and 3 and holder column 0. Whichever runs last decides which
                         ' editor a column uses.
                         .Columns(0).ColumnEdit = c1e05158c92614fb9b99ffc258b4ba783
                         .Columns(1).Caption = "Client Name"
@@ -244,10 +244,10 @@ Partial Public Class frmPOAmodification
                                     .TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
                                     .NullText = ""
                                 End With
-                                ' This replaces the editor PopulateGrid3 put on master column 4
-                                ' ("Signatory", field signcode). Calling PopulateGrid3 afterwards
+                                ' This replaces the editor PopulateGrid3 put on master column 3
+                                ' ("POA Product", field poaprodcode). Calling PopulateGrid3 afterwards
                                 ' puts the earlier editor back.
-                                grvwcdslmasterpoa.Columns(4).ColumnEdit = cc34fdd0b61c88e332121aa7ad8d00945
+                                grvwcdslmasterpoa.Columns(3).ColumnEdit = cc34fdd0b61c88e332121aa7ad8d00945
                             End If
                         End If
                         dt = Nothing
