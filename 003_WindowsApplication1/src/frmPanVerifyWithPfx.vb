@@ -10,12 +10,12 @@ Imports System.Web
 
 Public Class frmPanVerifyWithPfx
     Private Sub cmdbrowseFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdbrowseFile.Click
+        frmMain.Cmdlg.Filter = "ALL supported Files (*.pfx;*.p12)|*.pfx;*.p12|" & "Personal Information Exchange Files (*.pfx)|*.pfx|Private Information Exchange Files (*.p12)|*.p12"
+        frmMain.Cmdlg.Title = "Select File to Import"
         If frmMain.Cmdlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             If frmMain.Cmdlg.FileName = "" Then
                 Exit Sub
             Else
-                frmMain.Cmdlg.Filter = "ALL supported Files (*.pfx;*.p12)|*.pfx;*.p12|" & "Personal Information Exchange Files (*.pfx)|*.pfx|Private Information Exchange Files (*.p12)|*.p12"
-                frmMain.Cmdlg.Title = "Select File to Import"
                 ctxtpfxfilepath.Text = frmMain.Cmdlg.FileName
             End If
         End If
@@ -68,6 +68,8 @@ Public Class frmPanVerifyWithPfx
         Console.WriteLine("ITPS WebOnline Response:")
         Dim responseString As String = reader.ReadToEnd()
         ctxtresponse.Text = responseString
+        reader.Close()
+        webResponse.Close()
         dataStream.Close()
     End Sub
     Public Shared Function Sign(ByVal data As Byte(), ByVal certificate As X509Certificate2) As Byte()
