@@ -66,7 +66,7 @@ Partial Public Class frmParameter
             nchkCompanySpecific.Checked = IIf(Trim(dtGetCompanyDetails.Rows(0)(MainParameterZENSATRO.CompanySpecific)) = MainParameterLDCCMvalue.CompanySpecific, 1, 0)
 
             nchkAllowAll.Checked = IIf(Trim(dtGetCompanyDetails.Rows(0)(MainParameterZENSATRO.AllowAll)) = MainParameterLDCCMvalue.AllowAll, 1, 0)
-            ctxtSeriesCode.Text = IIf(IsDBNull(dtGetCompanyDetails.Rows(0)(MainParameterZENSATRO.DummyValue)), MainParameterLDCCMvalue.SpaceValue, Trim(dtGetCompanyDetails.Rows(0)(MainParameterZENSATRO.NCDEXPartyCode).ToString))
+            ctxtSeriesCode.Text = IIf(IsDBNull(dtGetCompanyDetails.Rows(0)(MainParameterZENSATRO.NCDEXPartyCode)), MainParameterLDCCMvalue.SpaceValue, Trim(dtGetCompanyDetails.Rows(0)(MainParameterZENSATRO.NCDEXPartyCode).ToString))
 
             nchkPartnerShipetc.Checked = IIf(Trim(dtGetCompanyDetails.Rows(0)(MainParameterZENSATRO.PartnerShipetc)) = MainParameterLDCCMvalue.PartnerShipetc, 1, 0)
 
