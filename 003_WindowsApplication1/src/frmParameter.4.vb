@@ -32,7 +32,7 @@ Partial Public Class frmParameter
                     v.MaMauTaiDuLieu = dt.Rows(0).Item("MaMauTaiDuLieu").ToString
                     v.MaMauBaoGiaoThuc = dt.Rows(0).Item("MaMauBaoGiaoThuc").ToString
                     v.MaMauNghiemThu = dt.Rows(0).Item("MaMauNghiemThu").ToString
-                    v.MaMauChamSoc = dt.Rows(0).Item("MaMauNghiemThu").ToString
+                    v.MaMauChamSoc = dt.Rows(0).Item("MaMauChamSoc").ToString
                     v.MaMauHuyHD = dt.Rows(0).Item("MaMauHuyHD").ToString
                     v.MaMauBaoGiaoThietBi = dt.Rows(0).Item("MaMauBaoGiaoThietBi").ToString
                     v.MaMauChiTietThietBi = dt.Rows(0).Item("MaMauChiTietThietBi").ToString
@@ -99,11 +99,11 @@ Partial Public Class frmParameter
                     v.DuongDanXuatFile = Trim(dt.Rows(0).Item("DuongDanXuatFile"))
                     v.DuongDanSaoLuu = Trim(dt.Rows(0).Item("DuongDanSaoLuu"))
                     v.GioSaoLuu = Trim(dt.Rows(0).Item("GioSaoLuu"))
-                    v.SoLanGuiLai = IIf(IsDBNull(dt.Rows(0).Item("SoLanGuiLai").ToString), "0", dt.Rows(0).Item("SoLanGuiLai").ToString)
-                    v.ThoiGianCho = IIf(IsDBNull(dt.Rows(0).Item("ThoiGianCho").ToString), "0", dt.Rows(0).Item("ThoiGianCho").ToString)
+                    v.SoLanGuiLai = IIf(IsDBNull(dt.Rows(0).Item("SoLanGuiLai")), "0", dt.Rows(0).Item("SoLanGuiLai").ToString)
+                    v.ThoiGianCho = IIf(IsDBNull(dt.Rows(0).Item("ThoiGianCho")), "0", dt.Rows(0).Item("ThoiGianCho").ToString)
                     v.SoNgayHetHan = IIf(IsDBNull(dt.Rows(0).Item("SoNgayHetHan").ToString), "0", dt.Rows(0).Item("SoNgayHetHan").ToString)
                     v.SoNgayCanhBao = IIf(IsDBNull(dt.Rows(0).Item("SoNgayCanhBao").ToString), "0", dt.Rows(0).Item("SoNgayCanhBao").ToString)
-                    v.SoDongToiDa = IIf(IsDBNull(dt.Rows(0).Item("SoDongToiDa").ToString), "0", dt.Rows(0).Item("SoDongToiDa").ToString)
+                    v.SoDongToiDa = IIf(IsDBNull(dt.Rows(0).Item("SoDongToiDa")), "0", dt.Rows(0).Item("SoDongToiDa").ToString)
                     v.ThoiGianTuDongLuu = IIf(dt.Rows(0).Item("ThoiGianTuDongLuu").ToString = "", 0, dt.Rows(0).Item("ThoiGianTuDongLuu").ToString)
                     v.HostPosting = IIf(dt.Rows(0).Item("HostPosting").ToString = "", "", dt.Rows(0).Item("HostPosting").ToString)
                     v.HostTaiDuLieu = IIf(dt.Rows(0).Item("HostTaiDuLieu").ToString = "", "", dt.Rows(0).Item("HostTaiDuLieu").ToString)
