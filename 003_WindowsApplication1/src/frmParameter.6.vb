@@ -167,6 +167,7 @@ Partial Public Class frmParameter
                 Msg = ""
 
                 sw = New System.IO.StreamWriter(ApplicationPath & strFileToImport, False, Encoding.Default)
+                Try
                 ' Rows are read by view row handle, so the order written is the grid's display
                 ' order. The firm file uses the same layout as the detail file: one field per
                 ' line, an empty line after each row, and EOF at the end.
@@ -197,7 +198,9 @@ Partial Public Class frmParameter
                 Next i
 
                 sw.WriteLine("EOF")
+                Finally
                 sw.Close()
+                End Try
 
                 ' An empty lookup is sent as an empty export path.
                 If IsNothing(lejvimportac.EditValue) Then
@@ -228,9 +231,11 @@ Partial Public Class frmParameter
                 ' fails, the save stops with nothing sent, and the files already written stay
                 ' in ApplicationPath.
                 If Not CheckFile(ApplicationPath, strFileNamek) Then
+                    WaitForm.Instance("Saved", Nothing) = False
                     Exit Sub
                 End If
                 If Not CheckFile(ApplicationPath, strFileName) Then
+                    WaitForm.Instance("Saved", Nothing) = False
                     Exit Sub
                 End If
 
