@@ -195,8 +195,9 @@ Partial Public Class frmParameter
             Dim objvalid As New clsValidate.CustomValidationRule
 
             With objvalid
-                ' Returning a Chr(0) key char discards a keystroke that fails the numeric rule.
-                If .Validate(sender, e.KeyChar, sender.Accesiblename.ToString, vbPictureBoxNumeric, False) = False Then
+                ' Returning a Chr(0) key char discards a keystroke that fails the numeric rule. The rule
+                ' refuses the characters of the box's AccessibleName; a box without one takes every key.
+                If .Validate(sender, e.KeyChar, CStr(sender.AccessibleName), vbPictureBoxNumeric, False) = False Then
                     e.KeyChar = Convert.ToChar(0)
                 End If
             End With
