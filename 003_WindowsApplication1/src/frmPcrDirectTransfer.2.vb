@@ -308,6 +308,7 @@ Public Class frmPcrDirectTransfer
             lcClientNo = ""
             lcTransNo = ""
             lctrannumber = 0
+            LnRetval = ""
             If gCompanyinfo(16) = "0022" Then
                 ' This compares the display text, and only the '0022' lookup has "Update". Under
                 ' Option Compare Text the match ignores case.
@@ -358,6 +359,7 @@ Public Class frmPcrDirectTransfer
                         ' For Update, the procedure runs only if a tblclupdaterequest row for this
                         ' transaction, client and firm already has status V. Otherwise no call is
                         ' made for this row.
+                        lccmd = Nothing
                         If lestatus.EditValue = "T" Then
                             ' lcTransNo and lcClientNo come from the current row just above.
                             Dim lcQry As Object = "select ntrannumber , ncommonclientnumber from tblclupdaterequest where ntrannumber = " & lcTransNo + " and ncommonclientnumber = " & lcClientNo + "  and cfirmnumber = '" & grvwpcrScanUpdate.GetRowCellValue(lcnt, "CurrentFirmNumber") & "' and cstatusflag = 'V' "
@@ -375,7 +377,9 @@ Public Class frmPcrDirectTransfer
                         ' "~" and a message, so "01~Bad status" shows "Bad status". "99" means
                         ' success. Anything else is shown whole, and the loop stops at the first
                         ' failure, leaving earlier rows already processed.
-                        If LnRetval.Substring(0, 2) = "01" Then
+                        If lccmd Is Nothing Then
+                            ' No call was made for this row.
+                        ElseIf LnRetval.Substring(0, 2) = "01" Then
                             XtraMessageBox.Show(lccmd(1), Me.Text)
                             callProcedure = False
                             Exit Function
@@ -468,7 +472,7 @@ Public Class frmPcrDirectTransfer
                 RequestCaption = String.Format("{0}Type", ReturnData("RequestType"))
                 muRequest = RequestTable(ReturnData("RequestType").ToString.Replace("Request", " Request"))
                 ''--Status--
-                muRequest.RequestTypeStatus = ReturnData("Status")
+                muRequest.RequestTypeStatus = ReturnData("CurrentStatus")
 
                 ReturnData.Add(RequestCaption, muRequest)
 
@@ -630,6 +634,8 @@ Public Class frmPcrDirectTransfer
                 FrmDalvezoPCR.MdiParent = frmMenu
                 FrmDalvezoPCR.Show()
                 If (lcoTuple.Item1 Is Nothing = False) Then
+                    ' The grid has no ClientCode column, so this is Nothing, and SearchClientCode then finds the
+                    ' request by its firm and transaction number alone (LdCode is the LD code, not the client code).
                     Dim lccode = lcoTuple.Item1("ClientCode")
                     Dim lcfirmnumber = lcoTuple.Item1("CurrentFirmNumber")
                     Dim lcTransNumber = lcoTuple.Item1("CurrentTransNumber")
