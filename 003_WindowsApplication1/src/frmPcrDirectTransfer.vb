@@ -39,7 +39,7 @@ Public Class frmPcrDirectTransfer
         Try
             If modGlobal.gSettings(16) = "True" Then               'Client Level Control
                 pcrdirSql = ""
-                pcrdirSql = pcrdirSql & " UPDATE CCMEXCEP.PCRDIRECT "
+                pcrdirSql = pcrdirSql & " SELECT * FROM CCMEXCEP.PCRDIRECT "
                 ' Between includes both ends. MMM follows the current culture's month names.
                 pcrdirSql = pcrdirSql & " WHERE TRANDATE Between '" & ddpFromDate.DateTime.ToString("dd/MMM/yyyy") & "' "
                 pcrdirSql = pcrdirSql & " and '" & ddpTodate.DateTime.ToString("dd/MMM/yyyy") & "' "
@@ -57,7 +57,7 @@ Public Class frmPcrDirectTransfer
                 End If
             ElseIf modGlobal.gSettings(16) = "False" Then          'Cluster Level control 
                 pcrdirSql = ""
-                pcrdirSql = pcrdirSql & " UPDATE SECUVAULT.VARDAN SET TRANSACTION_DATE=SYSDATE, "
+                pcrdirSql = pcrdirSql & " SELECT * FROM SECUVAULT.VARDAN "
                 pcrdirSql = pcrdirSql & " WHERE TRANDATE Between '" & ddpFromDate.DateTime.ToString("dd/MMM/yyyy") & "' "
                 pcrdirSql = pcrdirSql & " and '" & ddpTodate.DateTime.ToString("dd/MMM/yyyy") & "' "
                 pcrdirSql = pcrdirSql & " AND UPDATION_STATUS = '" & pstatus & "' "
@@ -177,6 +177,10 @@ Public Class frmPcrDirectTransfer
                             If dtUpdate.Rows.Count > 0 Then
                                 REnoCode = modTransaction.PostTransaction(Status, a, modGlobal.gDatabase, modGlobal.gUserCode, modGlobal.gBranchCodes(0), 1)
                                 words = Split(REnoCode, vbCr, -1, CompareMethod.Text)
+                            Else
+                                a.Clear()
+                                i = grvwpcrScanUpdate.GetRowCellValue(rowIndex, "CHKBOX")
+                                Continue For
                             End If
                         Else
                             REnoCode = modTransaction.PostTransaction(Status, a, modGlobal.gDatabase, modGlobal.gUserCode, modGlobal.gBranchCodes(0), 1)
@@ -310,7 +314,7 @@ Public Class frmPcrDirectTransfer
                 chkPhysicalreject.Visible = False
 
                 mLookuptable = ""
-                mLookuptable = mLookuptable & "SELECT STATUS_CODE,  STATUS_DESCRIPTION  FROM SECUVAULT.VARDANSTATUS "
+                mLookuptable = mLookuptable & "SELECT STATUS_CODE CODE,  STATUS_DESCRIPTION DESCRIPTION  FROM SECUVAULT.VARDANSTATUS "
                 If modGlobal.gEncryptionMode = 1 Then
                     modGlobal.gRandomKey = NextRandomKey()
                     mLookuptable = mLookuptable & "DES" & modGlobal.gRandomKey
@@ -392,11 +396,11 @@ Public Class frmPcrDirectTransfer
         WaitForm.Instance.SetResult = True
         ' Only True, False and 9 map to a refresh; any other status refreshes nothing. PcrGrid
         ' catches its own errors, so the wait flag is always reset.
-        If lestatus.EditValue = True Then
+        If Convert.ToString(lestatus.EditValue) = "True" Then
             Dim PcrRefresh As Object = PcrGrid("APPROVED")
-        ElseIf lestatus.EditValue = False Then
+        ElseIf Convert.ToString(lestatus.EditValue) = "False" Then
             Dim PcrRefresh As Object = PcrGrid("REJECTED")
-        ElseIf lestatus.EditValue = 9 Then
+        ElseIf Convert.ToString(lestatus.EditValue) = "9" Then
             Dim PcrRefresh As Object = PcrGrid("VERIFIED")
         End If
         WaitForm.Instance.SetResult = False
