@@ -50,9 +50,9 @@ Public Class frmPcrGroupingMaster
                 .Properties.Columns.Add(New LookUpColumnInfo("C_ID", 20, "Form Type"))
                 .Properties.Columns.Add(New LookUpColumnInfo("V_Name", 20, "Name"))
                 .Properties.DisplayMember = "C_ID"
-                ' EditValue returns V_Name, the value column, not the C_ID shown in the box.
-                .Properties.ValueMember = "V_Name"
-                ' The value column stays bound but is hidden in the popup.
+                ' EditValue returns C_ID, the value column, the same C_ID shown in the box.
+                .Properties.ValueMember = "C_ID"
+                ' The name column stays bound but is hidden in the popup.
                 .Properties.Columns(1).Visible = False
             End With
 
@@ -64,7 +64,7 @@ Public Class frmPcrGroupingMaster
                 .Properties.Columns.Add(New LookUpColumnInfo("V_CODE", 20, "Request Type"))
                 .Properties.Columns.Add(New LookUpColumnInfo("V_DESC", 20, "Name"))
                 .Properties.DisplayMember = "V_CODE"
-                .Properties.ValueMember = "V_DESC"
+                .Properties.ValueMember = "V_CODE"
                 .Properties.Columns(1).Visible = False
             End With
 
