@@ -417,11 +417,13 @@ Partial Public Class frmPledgePreference
             dnFillDisplay.Position = pnPosition
             dnFillDisplay.Enabled = True
             If pcFilterBoid = "" Then
-                LD_FilterGrid(dtOrderQuantity.Rows(dnFillDisplay.Position)(0).ToString, dtOrderQuantity.Rows(dnFillDisplay.Position)(1).ToString)
+                If dtOrderQuantity.Rows.Count > 0 Then
+                    LD_FilterGrid(dtOrderQuantity.Rows(dnFillDisplay.Position)(0).ToString, dtOrderQuantity.Rows(dnFillDisplay.Position)(1).ToString)
+                End If
             Else
                 LD_FilterGrid(pcFilterBoid, "")
             End If
-            ccboFirmnumber.Visible = False
+            ccboFirmnumber.Visible = True
 
 
             grvwFirmDetail.OptionsBehavior.Editable = False
