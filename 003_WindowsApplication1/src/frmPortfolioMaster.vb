@@ -62,6 +62,7 @@ Public Class frmPortfolioMaster
     Private Sub frmPortfolioMaster_KeyPress(sender As Object, e As KeyPressEventArgs) _
         Handles Me.KeyPress
         If (e.KeyChar = ChrW(Keys.Escape)) Then
+            If (pcFuncFlag = "Create") Or (pcFuncFlag = "Edit") Then Exit Sub
             pcFuncFlag = "C"
             RaiseEvent CancelClickProc()
         End If
@@ -397,9 +398,9 @@ Public Class frmPortfolioMaster
             ' Answering No returns to editing; the code field is editable again only when a new
             ' record was being created.
             ctxtPortfolioCode.Enabled = IIf(pcFuncFlag = "Create", True, False)
-            pcFuncFlag = "Edit"
+            If pcFuncFlag <> "Create" Then pcFuncFlag = "Edit"
         ElseIf pcSaveType = DialogResult.Cancel Then
-            pcFuncFlag = "Edit"
+            pcFuncFlag = "C"
             ObjLDcommonFunctions.LD_ClearControls(Me)
             ObjLDcommonFunctions.LD_EnableChange(Me, False)
             For Each BarItem In brMainMenu.Items
@@ -506,7 +507,7 @@ Public Class frmPortfolioMaster
     Private Sub grConPortfolioMaster_Click(sender As Object, e As EventArgs) Handles grConPortfolioMaster.Click
         Dim pnCurrentFocusedRowIndex As Integer
         pnCurrentFocusedRowIndex = grVwPortfolioMaster.GetFocusedDataSourceRowIndex()
-        If pnCurrentFocusedRowIndex > 0 Then
+        If pnCurrentFocusedRowIndex >= 0 Then
             DNFillDisplay.Position = grVwPortfolioMaster.GetFocusedDataSourceRowIndex()
             fn_GetDispDetails(dtFillDisplay.Rows(pnCurrentFocusedRowIndex)(0).ToString)
         End If
