@@ -79,7 +79,7 @@ Partial Class frmProcessStatus
         Me.ctxtPercError.Enabled = False
         Me.ctxtPercError.Location = New System.Drawing.Point(148, 179)
         Me.ctxtPercError.Name = "ctxtPercError"
-        Me.ctxtPercError.Properties.Mask.EditMask = "(\\d{0,6}\.?\d{0,2})"
+        Me.ctxtPercError.Properties.Mask.EditMask = "n2"
         Me.ctxtPercError.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.ctxtPercError.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtPercError.Size = New System.Drawing.Size(120, 24)
@@ -137,7 +137,7 @@ Partial Class frmProcessStatus
         Me.ctxtPercCorrect.Enabled = False
         Me.ctxtPercCorrect.Location = New System.Drawing.Point(148, 123)
         Me.ctxtPercCorrect.Name = "ctxtPercCorrect"
-        Me.ctxtPercCorrect.Properties.Mask.EditMask = "(\\d{0,6}\.?\d{0,2})"
+        Me.ctxtPercCorrect.Properties.Mask.EditMask = "n2"
         Me.ctxtPercCorrect.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.ctxtPercCorrect.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtPercCorrect.Size = New System.Drawing.Size(120, 24)
@@ -158,7 +158,7 @@ Partial Class frmProcessStatus
         Me.ctxtPercComple.Enabled = False
         Me.ctxtPercComple.Location = New System.Drawing.Point(148, 67)
         Me.ctxtPercComple.Name = "ctxtPercComple"
-        Me.ctxtPercComple.Properties.Mask.EditMask = "(\\d{0,6}\.?\d{0,2})"
+        Me.ctxtPercComple.Properties.Mask.EditMask = "n2"
         Me.ctxtPercComple.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.ctxtPercComple.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtPercComple.Size = New System.Drawing.Size(120, 24)
