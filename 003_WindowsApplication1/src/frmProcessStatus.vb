@@ -35,7 +35,7 @@ Public Class frmProcessStatus
             Dim dPercError As Double = (gcActive.RecError / gcActive.TotalRecord) * 100
             ctxtPercError.Text = dPercError
             If gcActive.TotalRecord = 1 Then
-                Select Case gcActive.TotalRecord > gcActive.RecOver + 1
+                Select Case gcActive.TotalRecord > gcActive.RecOver
                 Case True
 
                 Case False
