@@ -31,8 +31,8 @@ Partial Public Class frmProductSchemeMaster
             ctxtProductName.Text = Trim(loDatatable(0).Item("Cproductname").ToString)
             leAccountType.EditValue = loDatatable(0).Item("Caccounttype").ToString().Trim
             lefirmType.EditValue = loDatatable(0).Item("Cfirmtype").ToString().Trim
-            ntxtSubscription.Text = CType(loDatatable(0).Item("Nsubscriptionamount"), String)
-            If loDatatable(0).Item("Nsubscriptionamount") Is Nothing Then
+            ntxtSubscription.Text = loDatatable(0).Item("Nsubscriptionamount").ToString
+            If IsDBNull(loDatatable(0).Item("Nsubscriptionamount")) Then
                 chkSubscription.Checked = False
             Else
                 chkSubscription.Checked = True
@@ -97,7 +97,7 @@ Partial Public Class frmProductSchemeMaster
             lcCharges += grvwCharges.GetRowCellValue(lnItrateCharge, "CCHARGESCODE").ToString.Trim & "~"
             lcCharges += grvwCharges.GetRowCellValue(lnItrateCharge, "CCHARGESDESCRIPTION").ToString.Trim & "~"
             lcCharges += grvwCharges.GetRowCellValue(lnItrateCharge, "NCHARGEAMOUNT").ToString.Trim & "~"
-            lcCharges &= grvwCharges.GetRowCellValue(lnItrateCharge, "NINCLUSIVE") + "~|"
+            lcCharges &= grvwCharges.GetRowCellValue(lnItrateCharge, "NINCLUSIVE").ToString.Trim & "~|"
         Next
 
 
