@@ -41,8 +41,8 @@ Partial Public Class frmProductSchemeMaster
             ' match a lookup entry exactly to be shown.
             leAccountType.EditValue = objdstcode(0)(ProductAccountType).ToString().Trim()
             lefirmType.EditValue = objdstcode(0)(ProductFirmType).ToString().Trim()
-            ntxtSubscription.Text = objdstcode(0)(Subscription)
-            If objdstcode(0)(Subscription) Is Nothing Then
+            ntxtSubscription.Text = objdstcode(0)(Subscription).ToString()
+            If objdstcode(0)(Subscription) Is Nothing OrElse IsDBNull(objdstcode(0)(Subscription)) Then
                 chkSubscription.Checked = False
             Else
                 chkSubscription.Checked = True
