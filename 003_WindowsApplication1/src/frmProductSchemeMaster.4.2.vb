@@ -107,8 +107,9 @@ Partial Public Class frmProductSchemeMaster
                 lcArray.Add("icSmsfile¥I¥C¥" & lcSms)
                 lcArr = Nothing
                 lcErrStr = LD_ExecProcedure("ZENSATRO.sp_Productschememasterccm", lcArray, gcUserId, gcUserPass, gcDataString(0), 1)
-                ' Only a reply starting with "99" counts as success. A reply shorter than two
-                ' characters throws here and is handled by the Catch.
+                ' Only a reply starting with "99" counts as success; a failure is "98Error" and its
+                ' message, shown from character 7. A reply shorter than two characters throws here and
+                ' is handled by the Catch.
                 If lcErrStr.Substring(0, 2) <> "99" Then
                     DevExpress.XtraEditors.XtraMessageBox.Show(lcErrStr.Substring(7), "Product Scheme Master Save", MessageBoxButtons.OK)
                 Else
@@ -297,10 +298,10 @@ Partial Public Class frmProductSchemeMaster
             grvwTradePlatform.SetRowCellValue(i, Me.grvwTradePlatform.Columns(1), leAccountType.Text.ToString.Trim)
         Next
         For i As Integer = 0 To grvwDpscheme.RowCount - 1
-            grvwDpscheme.SetRowCellValue(i, Me.grvwTradePlatform.Columns(1), leAccountType.Text.ToString.Trim)
+            grvwDpscheme.SetRowCellValue(i, Me.grvwDpscheme.Columns(1), leAccountType.Text.ToString.Trim)
         Next
         For i As Integer = 0 To grvwCharge.RowCount - 1
-            grvwCharge.SetRowCellValue(i, Me.grvwTradePlatform.Columns(1), leAccountType.Text.ToString.Trim)
+            grvwCharge.SetRowCellValue(i, Me.grvwCharge.Columns(1), leAccountType.Text.ToString.Trim)
         Next
 
     End Sub
