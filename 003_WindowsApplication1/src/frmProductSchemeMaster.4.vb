@@ -269,15 +269,21 @@ Partial Public Class frmProductSchemeMaster
                 ' pcEditFlag kept, so the user can save again in the same mode.
                 pcEditFlag = String.Empty
             ElseIf lcMesage = DialogResult.No Then
-                ' No keeps the form editable, sets the same flag value Edit uses and locks the
-                ' product code. A later save therefore goes out with that flag even when the
-                ' record began as an Add.
-                pcEditFlag = GetEnglishOfValue(149407)
+                ' No keeps the form editable and keeps the current mode. The product code stays
+                ' locked only while editing, so a record begun as an Add is still saved as one.
+                If pcEditFlag <> GetEnglishOfValue(135876) Then
+                    pcEditFlag = GetEnglishOfValue(149407)
+                End If
                 loFunctions.LD_EnableChange(Me, True)
-                ctxtProductCode.Enabled = False
+                ctxtProductCode.Enabled = (pcEditFlag = GetEnglishOfValue(135876))
             ElseIf lcMesage = DialogResult.Cancel Then
                 pcEditFlag = String.Empty
                 loFunctions.LD_EnableChange(Me, False)
+                CType(grvwTradePlatform, GridView).OptionsBehavior.Editable = False
+                CType(grvwDpscheme, GridView).OptionsBehavior.Editable = False
+                CType(grvwCharge, GridView).OptionsBehavior.Editable = False
+                CType(grvwEmail, GridView).OptionsBehavior.Editable = False
+                CType(grvwSms, GridView).OptionsBehavior.Editable = False
                 ' Cancel enables every toolbar item except the one whose caption matches the value
                 ' a successful save passes to LD_EnableDisableToolBar.
                 For Each item In brMainMenu.Items
