@@ -127,7 +127,7 @@ Partial Public Class frmProductSchemeMaster
             Merr = chkvalidate(ntxtSubscription, Merr)
             ' Both sides are always evaluated, and a zero amount is accepted even when chkvalidate
             ' returned a message.
-            If Merr.Trim = "" Or ntxtSubscription.Text = 0 Then
+            If Merr.Trim = "" Or (ntxtSubscription.Text <> "" AndAlso ntxtSubscription.Text = 0) Then
                 e.Cancel = False
             Else
                 ntxtSubscription.ErrorIconAlignment = ErrorIconAlignment.BottomRight
