@@ -98,7 +98,7 @@ Public Class frmProfileMaster
             Dim lnLineNo As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnLineNo = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbNewLine & "Method : " & MethodBase.GetCurrentMethod.Name & vbNewLine & "Line No : " & lnLineNo, "ZENSATRO Error")
@@ -162,7 +162,7 @@ Public Class frmProfileMaster
             Dim lnLineNo As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnLineNo = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbNewLine & "Method : " & MethodBase.GetCurrentMethod.Name & vbNewLine & "Line No : " & lnLineNo, "ZENSATRO Error")
@@ -194,7 +194,7 @@ Public Class frmProfileMaster
             Dim lnLineNo As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnLineNo = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbNewLine & "Method : " & MethodBase.GetCurrentMethod.Name & vbNewLine & "Line No : " & lnLineNo, "ZENSATRO Error")
@@ -227,7 +227,7 @@ Public Class frmProfileMaster
             ' blank for the first profile. With codes 1, 2 and 7 it proposes 8.
             LcStr = LcStr & " Select max(nprofilecode) + 1  as NPROFILECODE "
             LcStr = LcStr & " from tblUTIProfile tblUTIProfile "
-            LcStr = LcStr & " Order by tblUTIProfile.NPROFILECODE "
+            LcStr = LcStr & " Order by 1 "
 
             ' This replaces the form-level moDataTable with the one-row result. Save and Cancel
             ' both reload the list through FillDNFillDisplay before they use row positions again.
@@ -239,7 +239,7 @@ Public Class frmProfileMaster
             If moDataTable.Rows.Count > 0 Then
                 ctxtProfileCode.Text = Trim(moDataTable.Rows(0).Item("NPROFILECODE").ToString)
             End If
-            ctxtProfileCode.Enabled = False
+            ctxtProfileCode.Enabled = (ctxtProfileCode.Text.Trim = "")
             DNFillDisplay.Enabled = False
             ctxtProfileName.Text = ""
             ctxtProfileCode.Focus()
@@ -247,7 +247,7 @@ Public Class frmProfileMaster
             Dim lnLineNo As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnLineNo = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbNewLine & "Method : " & MethodBase.GetCurrentMethod.Name & vbNewLine & "Line No : " & lnLineNo, "ZENSATRO Error")
@@ -457,12 +457,12 @@ Public Class frmProfileMaster
             moLDToolBar.LD_EnableDisableToolBar(Me.brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = "X"
         ElseIf lcSave = 7 Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' This reads the mode before the next line overwrites it, so the code field becomes
+            ' This reads the mode, which is kept for the next save, so the code field becomes
             ' editable again only for a new record.
             ctxtProfileCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf lcSave = 2 Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
@@ -681,7 +681,7 @@ Public Class frmProfileMaster
             End If
         End If
     End Sub
-    Private Sub grVwProfileMaster_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grVwProfileMaster.KeyDown
+    Private Sub grVwProfileMaster_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grVwProfileMaster.KeyUp
         Try
             If mCucat = "I" Or mCucat = "U" Then
                 Exit Sub
@@ -700,6 +700,9 @@ Public Class frmProfileMaster
 
     Private Sub grConProfileMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grConProfileMaster.Click
         Try
+            If mCucat = "I" Or mCucat = "U" Then
+                Exit Sub
+            End If
             Dim lnMovePrevious As Integer = grVwProfileMaster.GetFocusedDataSourceRowIndex()
             If lnMovePrevious < 0 Then
                 Exit Sub

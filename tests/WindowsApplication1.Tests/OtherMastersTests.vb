@@ -454,6 +454,26 @@ Public Class OtherMastersTests
         End Try
     End Sub
 
+    ''' <summary>Profile Add proposes the next code; a Save answered No keeps the new profile, which the next Save adds.</summary>
+    <Fact>
+    Public Sub ProfileAddProposesTheNextCodeAndSavesAfterANo()
+        Dim opened = Me.Opened("mnuProfileMaster", "frmProfileMaster")
+        Dim screen = opened.Screen
+        Try
+            Dim code = Rows("select max(nprofilecode) + 1 from tblutiprofile").Rows(0)(0).ToString()
+            Assert.Empty(Click(screen, "Add"))
+            Assert.Equal(code, CStr(Member(screen, "ctxtProfileCode").Text))
+            If code = "" Then code = "20" : Type(screen, "ctxtProfileCode", code)
+            Type(screen, "ctxtProfileName", "STEADY")
+            Assert.Equal({"Do You Want To Save"}, Click(screen, "Save", answer:=DialogResult.No))
+            Assert.Equal(2, Click(screen, "Save").Count)
+            Assert.Equal("STEADY", CStr(Rows($"select cprofilename from tblutiprofile where nprofilecode = {code}").Rows(0)(0)))
+            Click(screen, "Delete")
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>A bill category saved without a name is refused with the save's answer, not the database's not-null error.</summary>
     <Fact>
     Public Sub BillCategoryWithoutANameIsRefused()
