@@ -11,7 +11,7 @@ Imports DevExpress.XtraEditors.Controls
 ''' <summary>
 ''' Profile maintenance screen. Toolbar clicks raise private events that are handled in this class.
 ''' pcNKey holds the mode, which is sent to the procedure as NTYPE: "A" add, "E" edit, "X" delete,
-''' "D" display after reset, "N" after a declined save, "F" search. Option Compare Text makes string
+''' "D" display after reset, "N" after a save or its Cancel, "F" search. Option Compare Text makes string
 ''' comparisons in this file ignore case.
 ''' </summary>
 Public Class frmProfileMaster
@@ -47,7 +47,7 @@ Public Class frmProfileMaster
     Dim objclsMasterother As New TORVEDOR.clsMasterother
 
     Sub New()
-        ' The wait form is closed at the end of the Try block in frmProfileMaster_Load.
+        ' The wait form is closed in frmProfileMaster_Load, at the end of the Try block or in its Catch block.
         WaitForm.Instance("Loading...", Me) = True
         ' This call is required by the designer.
         InitializeComponent()
@@ -65,9 +65,7 @@ Public Class frmProfileMaster
 
     Private Sub frmProfileMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = Chr(Keys.Escape) Then
-            ' The mode is set to "D" before ResetClick asks for confirmation, so it stays "D"
-            ' whether or not the user answers Yes.
-            pcNKey = "D"
+            ' ResetClick sets the mode to "D" only when the user answers Yes.
             RaiseEvent ResetClick()
         End If
     End Sub
@@ -126,13 +124,15 @@ Public Class frmProfileMaster
 
         Catch ex As Exception
 
+            WaitForm.Instance("Loading...", Nothing) = False
+
             ' The message shows the method name and a number taken from the text after the first
             ' "line" in the stack trace. cp stays 0 when that text is not found.
             Dim cp As Integer
             ' Each regex call is limited to one second.
             If Regex.IsMatch(ex.StackTrace, "line", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, "line", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    cp = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    cp = CInt(Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)))
                 End If
             End If
             Dim Result As DialogResult = XtraMessageBox.Show(Me, "Message : " & ex.Message & vbCrLf & "Sub : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & "  Line : " & cp, "CCM")
@@ -572,6 +572,7 @@ Public Class frmProfileMaster
                             lcl_toolbar.LD_EnableDisableToolBar(brMainMenu, "mnusave")
                             lcl_cmn.LD_EnableChange(Me, False)
                             DNFillDisplay.Enabled = True
+                            pcNKey = "N"
                         End If
 
                     End If
@@ -579,10 +580,9 @@ Public Class frmProfileMaster
 
             Case Windows.Forms.DialogResult.No
                 lcl_cmn.LD_EnableChange(Me, True)
-                ' This reads the mode before the next line overwrites it, so the code field is
-                ' enabled again only when the user was adding.
+                ' The mode is kept for the next save, so the code field is enabled again only
+                ' when the user was adding.
                 ctxtProfileCode.Enabled = IIf(pcNKey = "A", True, False)
-                pcNKey = "N"
 
             Case Windows.Forms.DialogResult.Cancel
                 pcNKey = "N"
@@ -837,6 +837,9 @@ Public Class frmProfileMaster
     ''' </summary>
     Private Sub grVwProfileMaster_FocusedRowChanged(sender As Object, e As EventArgs) Handles grConProfileMaster.Click
         Try
+            If pcNKey = "A" Or pcNKey = "E" Then
+                Exit Sub
+            End If
             Dim currentpos As Integer
             currentpos = grVwProfileMaster.GetFocusedDataSourceRowIndex()
             If currentpos < 0 Then
