@@ -116,10 +116,11 @@ Partial Public Class frmProfileSetting
             ctxtCDSLConnectionString.Enabled = False
             ctxtNSDLConnectionString.Enabled = False
 
-            ' This runs only when loading succeeds; an exception skips it and goes to the error
-            ' handler.
+            ' This runs only when loading succeeds; an exception skips it and the error
+            ' handler hides the wait form instead.
             WaitForm.Instance("b", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("b", Nothing) = False
             LD_ErrorMassage(ex, Me)
         End Try
     End Sub
