@@ -68,6 +68,7 @@ Public Class frmProfileSetting
             ' the checker count can change.
             mCuact = "U"
             mbRecordSave = False
+            mbchkconnect = False
             moLdcommFunc.LD_EnableChange(Me, True)
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Edit")
             ctxtLdUsername.Enabled = True
@@ -134,8 +135,8 @@ Public Class frmProfileSetting
         Try
 
             lcerrstring = ""
-            ' Saving needs a test since the last save, No, Cancel or form load, because each of
-            ' those resets mbchkconnect.
+            ' Saving needs a test since the last Edit, save, No, Cancel or form load, because each
+            ' of those resets mbchkconnect.
             If mbchkconnect = False Then
                 XtraMessageBox.Show("Test the Connection First", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
                 Exit Sub
@@ -247,10 +248,14 @@ Public Class frmProfileSetting
                             lcUsername = lcUsername + " Select tblCompanymaster.nDpid as nDpid,tblCompanymaster.nFirmnumber as nFirmnumber "
                             lcUsername = lcUsername + " From dpCdsl.tblCompanymaster@cmcdsllink tblCompanymaster Order by tblCompanymaster.nDpid "
                             ' Only the lowest nDpid, reached through the database link, is kept.
-                            ' An empty company master makes Rows(0) throw into the Catch after the
-                            ' profile is already saved.
+                            ' An empty or failed company master query is reported, and gNdpid
+                            ' keeps its value.
                             lctable1 = ModDataCall.LD_DataTable(lcUsername, gcUserId, gcUserPass, gcdataString(0), lcerrstring)
-                            gNdpid = lctable1.Rows(0)("nDpid")
+                            If lctable1 IsNot Nothing AndAlso lctable1.Rows.Count > 0 Then
+                                gNdpid = lctable1.Rows(0)("nDpid")
+                            Else
+                                XtraMessageBox.Show("Company Master Details Not Found " + lcerrstring, "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
+                            End If
                             lctable1 = Nothing
                         End If
                         If Trim(lctable.Rows(0)("cldnsdlconnectstring").ToString) = "" Then
@@ -395,6 +400,9 @@ Public Class frmProfileSetting
                     .Add("icldnsdlpassword¥I¥C¥" + CryptingEngine.Encrypt(ctxtNSDLPassword.Text))
                 End With
                 lcerrstring = ModDataCall.LD_ExecProcedure("ZENSATRO.sp_profile", moArryList1, gcUserId, gcUserPass, gcdataString(0), 1)
+                If lcerrstring.Substring(0, 2) <> "99" Then
+                    XtraMessageBox.Show(lcerrstring.Substring(2), "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
+                End If
             End If
             mbchkconnect = False
             ' Passwords and connection strings start disabled, and Edit enables only the
@@ -692,10 +700,11 @@ Public Class frmProfileSetting
                 XtraMessageBox.Show("Invalid Characters", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
                 e.Cancel = True
                 ctxtDisplaySlab.Focus()
+            Else
+                ' The result is final for this check, so review here before changing how the Display
+                ' Slab check cancels validation.
+                e.Cancel = False
             End If
-            ' The result is final for this check, so review here before changing how the Display
-            ' Slab check cancels validation.
-            e.Cancel = False
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
@@ -724,6 +733,7 @@ Public Class frmProfileSetting
         Dim loitem As Object
         Try
             lchoice = XtraMessageBox.Show("Clear Form Details", "ZENSATRO - " + Me.Text, MessageBoxButtons.YesNoCancel)
+            If lchoice <> vbYes Then Exit Sub
             mbRecordSave = False
             ctxtLDPassword.Enabled = False
             ctxtCDSLPassword.Enabled = False

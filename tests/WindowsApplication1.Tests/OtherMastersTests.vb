@@ -667,6 +667,20 @@ Public Class OtherMastersTests
         End Try
     End Sub
 
+    ''' <summary>Profile Setting: Escape answered No leaves the edit as it was, its inputs open.</summary>
+    <Fact>
+    Public Sub ProfileSettingEscapeAnsweredNoKeepsEditing()
+        Dim opened = Me.Opened("ProfileInfo", "frmProfileSetting")
+        Try
+            Click(opened.Screen, "Edit")
+            Dim escape = Sub() GetType(Control).GetMethod("OnKeyDown", Any).Invoke(opened.Screen, {New KeyEventArgs(Keys.Escape)})
+            Assert.Equal({"Clear Form Details"}, Doing(escape, DialogResult.No))
+            Assert.True(CType(Member(opened.Screen, "ctxtLdUsername"), Control).Enabled)
+        Finally
+            Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>CM Document Master: add a document of a proof and save, find it with Browse, modify it, export the list, delete it.</summary>
     <Fact>
     Public Sub DocumentIsAddedFoundModifiedAndDeletedThroughItsToolbar()
