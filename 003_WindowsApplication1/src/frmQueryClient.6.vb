@@ -44,9 +44,9 @@ Partial Public Class frmQueryClient
                 gridView.ExportToXlsx(entityName)
             End If
             If choice = "XLS" Then
-                ' XLS is written only when grvwAllDetails has at most 60000 rows; otherwise no
+                ' XLS is written only when the exported grid has at most 60000 rows; otherwise no
                 ' file is written and no message is shown.
-                If grvwAllDetails.RowCount <= 60000 Then
+                If gridView.RowCount <= 60000 Then
                     gridView.ExportToXls(entityName)
                 End If
             End If

@@ -542,7 +542,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Set
         End Property
 
-        Public ReadOnly Property RowCount As Integer
+        Public Overrides ReadOnly Property RowCount As Integer
             Get
                 Return If(Rows()?.Count, 0)
             End Get

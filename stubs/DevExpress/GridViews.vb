@@ -418,6 +418,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
+        Public Overridable ReadOnly Property RowCount As Integer
+            Get
+                Return 0
+            End Get
+        End Property
+
         Friend Overridable Sub Attach(grid As GridControl)
         End Sub
 
