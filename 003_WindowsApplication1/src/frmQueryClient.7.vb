@@ -43,6 +43,7 @@ Partial Public Class frmQueryClient
         Dim xMyExtension As String = System.IO.Path.GetExtension(strPath)
 
         Dim xPath As String
+        Dim objWriter As System.IO.StreamWriter = Nothing
         Try
             _ADO.IP_Add()
             If blnDetailSelection Then
@@ -56,7 +57,7 @@ Partial Public Class frmQueryClient
                         Dim strFileName As String = xMyDrive & "\" & xMyFolder.Trim & "_" & ChkDetailSelection.Properties.Items(int1).Value.ToString.Trim & ".txt"
                         ' False overwrites any leftover text file of the same name.
                         ' Encoding.Default writes in the machine's ANSI code page.
-                        Dim objWriter As New System.IO.StreamWriter(strFileName, False, System.Text.Encoding.Default)
+                        objWriter = New System.IO.StreamWriter(strFileName, False, System.Text.Encoding.Default)
                         Dim strdata As String = ""
                         ' This leading blank line, the header line and the blank line after it fix
                         ' the sheet layout. After two rows are inserted on top, the header lands
@@ -80,13 +81,12 @@ Partial Public Class frmQueryClient
                                 objWriter.WriteLine(strdata)
                                 objWriter.WriteLine("")
                                 dtgrData = Nothing
-                                ' The first branch needs DataSource to be a DataTable and the
-                                ' second needs a DataView. A mismatch throws, and the catch below
-                                ' then ends the whole export.
+                                ' The first branch needs DataSource to be a DataTable. A mismatch
+                                ' throws, and the catch below then ends the whole export.
                                 If grvwAllDetails.SelectedRowsCount = 0 Then
                                     dtgrData = grConAllDetails.DataSource
                                 Else
-                                    dtgrData = CType(grConAllDetails.DataSource, DataView).ToTable
+                                    dtgrData = SelectedRowsTable(grvwAllDetails)
                                 End If
                             Case constModReportDetailsDeletedAccounts
                                 ' The deleted, CDSL and NSDL lists are exported only when their
@@ -107,7 +107,7 @@ Partial Public Class frmQueryClient
                                     If grVwLDDetails.SelectedRowsCount = 0 Then
                                         dtgrData = grConLDDetails.DataSource
                                     Else
-                                        dtgrData = CType(grConLDDetails.DataSource, DataView).ToTable
+                                        dtgrData = SelectedRowsTable(grVwLDDetails)
                                     End If
                                 Else
                                     objWriter.Close()
@@ -132,7 +132,7 @@ Partial Public Class frmQueryClient
                                     If grVwCDSLDetails.SelectedRowsCount = 0 Then
                                         dtgrData = grConCDSLDetails.DataSource
                                     Else
-                                        dtgrData = CType(grConCDSLDetails.DataSource, DataView).ToTable
+                                        dtgrData = SelectedRowsTable(grVwCDSLDetails)
                                     End If
                                 Else
                                     objWriter.Close()
@@ -157,7 +157,7 @@ Partial Public Class frmQueryClient
                                     If grVwNSDLDetails.SelectedRowsCount = 0 Then
                                         dtgrData = grConNSDLDetails.DataSource
                                     Else
-                                        dtgrData = CType(grConNSDLDetails.DataSource, DataView).ToTable
+                                        dtgrData = SelectedRowsTable(grVwNSDLDetails)
                                     End If
                                 Else
                                     objWriter.Close()
@@ -181,29 +181,27 @@ Partial Public Class frmQueryClient
                             Next int2
                             objWriter.Close()
                             'open txt file on excel
-                            Dim x As New Excel.Application, xlWS As New Worksheet, strline As String = ""
+                            Dim x As New Excel.Application, xlWS As Worksheet = Nothing, strline As String = ""
 
-                            ' GetObject with no path attaches to an Excel instance that is already
-                            ' running. The instance created on the line above makes sure one
-                            ' exists.
-                            x = CType(GetObject(, "Excel.Application"), Object)
+                            ' Each item uses the Excel instance created on the line above, which
+                            ' is quit once its workbook has been saved.
                             ' The opened text file becomes the active workbook that all the
                             ' following x.Range and x.Cells calls act on.
-                            x.Workbooks.OpenText(strFileName, , , , XlTextQualifier.xlTextQualifierDoubleQuote)
+                            x.Workbooks.OpenText(strFileName, , , XlTextParsingType.xlDelimited, XlTextQualifier.xlTextQualifierDoubleQuote, Comma:=True)
                             ' Two whole rows are inserted at the top to hold the company title and
                             ' the report header.
-                            Dim xlSourceRange As Range = x.Range(x.Cells(1, 1), x.Cells(2, dtgrData.Columns.Count - 1)).EntireRow
+                            Dim xlSourceRange As Range = x.Range(x.Cells(1, 1), x.Cells(2, dtgrData.Columns.Count)).EntireRow
                             'insert two rows in excel document on top
                             xlSourceRange.Insert(XlInsertShiftDirection.xlShiftDown, False)
                             'merge and set properties of 1st row - report name
-                            x.Range(x.Cells(1, 1), x.Cells(1, dtgrData.Columns.Count - 1)).Merge(True)
-                            x.Range(x.Cells(1, 1), x.Cells(1, dtgrData.Columns.Count - 1)).EntireRow.RowHeight = 15
+                            x.Range(x.Cells(1, 1), x.Cells(1, dtgrData.Columns.Count)).Merge(True)
+                            x.Range(x.Cells(1, 1), x.Cells(1, dtgrData.Columns.Count)).EntireRow.RowHeight = 15
                             x.Cells(1, 1) = _ADO.CompanyName
                             x.Cells(1, 1).Font.Bold = True
                             x.Cells(1, 1).Font.Size = 12
                             'merge and set properties of 2nd row - report header
-                            x.Range(x.Cells(2, 1), x.Cells(2, dtgrData.Columns.Count - 1)).Merge(True)
-                            x.Range(x.Cells(2, 1), x.Cells(2, dtgrData.Columns.Count - 1)).EntireRow.RowHeight = 15
+                            x.Range(x.Cells(2, 1), x.Cells(2, dtgrData.Columns.Count)).Merge(True)
+                            x.Range(x.Cells(2, 1), x.Cells(2, dtgrData.Columns.Count)).EntireRow.RowHeight = 15
                             ' In "dd/MMM/yyyy" the month name and the "/" separator both follow
                             ' the current culture.
                             x.Cells(2, 1) = "Report - " & ChkDetailSelection.Properties.Items(int1).Value.ToString.Trim & " Report Generated On - " & Now.ToString("dd/MMM/yyyy")
@@ -211,7 +209,7 @@ Partial Public Class frmQueryClient
                             x.Cells(2, 1).Font.Size = 12
                             'highlight header
                             x.Range(x.Cells(4, 1), x.Cells(4, dtgrData.Columns.Count)).Interior.ColorIndex = 15
-                            x.Range(x.Cells(1, 1), x.Cells(1, dtgrData.Columns.Count)).Interior.Pattern = 1
+                            x.Range(x.Cells(4, 1), x.Cells(4, dtgrData.Columns.Count)).Interior.Pattern = 1
                             x.Range(x.Cells(4, 1), x.Cells(4, dtgrData.Columns.Count)).Borders.LineStyle = XlLineStyle.xlContinuous
                             x.Range(x.Cells(4, 1), x.Cells(4, dtgrData.Columns.Count)).Font.Name = "Arial"
                             x.Range(x.Cells(4, 1), x.Cells(4, dtgrData.Columns.Count)).Font.Size = 9
@@ -248,6 +246,7 @@ Partial Public Class frmQueryClient
                             x.ActiveWorkbook.Save()
                             x.Visible = False
                             x.ActiveWorkbook.Close()
+                            x.Quit()
                             ' The wait form is hidden before each success message, so one message
                             ' appears per workbook.
                             WaitForm.Instance.Hide()
@@ -264,8 +263,20 @@ Partial Public Class frmQueryClient
             End If
         Catch ex As Exception
             ' An error stops the remaining items. Workbooks saved before the error stay on disk.
+            If objWriter IsNot Nothing Then objWriter.Close()
             CheckExceptions(ex, Me)
         End Try
     End Sub
+
+    Private Function SelectedRowsTable(ByVal view As GridView) As DataTable
+        Dim dtSel As DataTable = Nothing
+        For Each intH As Integer In view.GetSelectedRows()
+            Dim drSel As DataRow = view.GetDataRow(intH)
+            If drSel Is Nothing Then Continue For
+            If dtSel Is Nothing Then dtSel = drSel.Table.Clone()
+            dtSel.ImportRow(drSel)
+        Next
+        Return dtSel
+    End Function
 
 End Class

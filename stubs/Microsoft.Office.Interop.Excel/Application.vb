@@ -41,6 +41,13 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
+        ' Quitting closes the workbooks still open, unsaved.
+        Public Sub Quit()
+            While ActiveWorkbook IsNot Nothing
+                Workbooks.Remove(ActiveWorkbook)
+            End While
+        End Sub
+
     End Class
 
     ' Stand-in for Excel's Window: holds whether panes are frozen.

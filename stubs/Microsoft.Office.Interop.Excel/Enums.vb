@@ -6,6 +6,10 @@ Namespace Microsoft.Office.Interop.Excel
         xlTextQualifierDoubleQuote = 1
     End Enum
 
+    Public Enum XlTextParsingType
+        xlDelimited = 1
+    End Enum
+
     Public Enum XlInsertShiftDirection
         xlShiftDown = -4121
     End Enum
