@@ -11,17 +11,17 @@ Partial Public Class frmQueryClient
     ''' workbook. lnCols and lnrows are the grid's column and row counts.
     ''' </summary>
     Sub Format_GridExcelfile(ByVal lcfilename As String, ByVal lcheader As String, ByVal lnCols As Integer, ByVal lnrows As Integer)
+        Dim ObjExcel As Excel.Application = Nothing
         Try
             ImportMsExcelCode()
             Dim rptDate As String = ""
             Dim rptCode As Integer = 0
-            Dim ObjExcel As New Excel.Application
-            Dim ObjSht As New Excel.Worksheet
-            Dim ObjSheet As New Excel.Worksheet
+            Dim ObjSht As Excel.Worksheet = Nothing
+            Dim ObjSheet As Excel.Worksheet = Nothing
             Dim lcHeaderMainText As String = ""
-            ' GetObject without a path attaches to an Excel instance that is already running. If
-            ' none is running it throws, and the error goes to HandleError.
-            ObjExcel = CType(GetObject(, "Excel.Application"), Excel.Application)
+            ' The file is formatted in an Excel instance of its own, which is quit at the end or
+            ' on an error.
+            ObjExcel = New Excel.Application
             ObjExcel.Workbooks.OpenText(lcfilename)
             ' Inserting eight rows at the top pushes the exported grid down, so its column header
             ' lands on row 9 and data starts at row 10. Every later cell address depends on this
@@ -84,7 +84,7 @@ Partial Public Class frmQueryClient
             ' Data rows run from 10 to lnrows + 9, so 50 rows fill rows 10 to 59.
             ObjExcel.Range(ObjExcel.Cells(10, 1), ObjExcel.Cells(lnrows + 9, lnCols)).RowHeight = 18
 
-            ObjExcel.Range(ObjExcel.Cells(8, 1), ObjExcel.Cells(9, lnCols)).VerticalAlignment = DevExpress.Utils.VertAlignment.Center
+            ObjExcel.Range(ObjExcel.Cells(8, 1), ObjExcel.Cells(9, lnCols)).VerticalAlignment = Excel.XlVAlign.xlVAlignCenter
 
             ObjExcel.Range(ObjExcel.Cells(9, 1), ObjExcel.Cells(lnrows + 9, lnCols + 1)).Columns.AutoFit()
             ObjExcel.Range(ObjExcel.Cells(1, 1), ObjExcel.Cells(8, lnCols)).BorderAround(1)
@@ -98,7 +98,7 @@ Partial Public Class frmQueryClient
             ' The filter row is fixed at columns A to K, whatever lnCols is.
             ObjSheet.Range("A9:K9").AutoFilter(1)
 
-            ObjExcel.ActiveWorkbook.VBProject.VBComponents.Item(1).CodeModule.AddFromString(CStr(GetExcelCode.Chars(lnCols)))
+            ObjExcel.ActiveWorkbook.VBProject.VBComponents.Item(1).CodeModule.AddFromString(GetExcelCode())
 
             ' Selecting row 10 before freezing keeps the title block and header row visible while
             ' scrolling.
@@ -108,20 +108,25 @@ Partial Public Class frmQueryClient
             ObjExcel.ActiveWorkbook.Save()
             ObjExcel.Visible = False
             ObjExcel.ActiveWorkbook.Close()
+            ObjExcel.Quit()
             EndExcelCode()
         Catch ex As Exception
+            If ObjExcel IsNot Nothing Then
+                ObjExcel.DisplayAlerts = False
+                ObjExcel.Quit()
+            End If
             HandleError(ex, Me)
         End Try
     End Sub
     ''' <summary>
     ''' Builds VBA source for a Worksheet_Change handler. A single-cell edit inside A10 to K(row
-    ''' count + 5) unbolds that row. A cleared cell colours the row with index 1, any other value
+    ''' count + 9) unbolds that row. A cleared cell colours the row with index 1, any other value
     ''' with index 5. dtRpt must be set before this runs.
     ''' </summary>
     Function GetExcelCode() As String
         Dim lcExcelCode As String = ""
         lcExcelCode = lcExcelCode & "Private Sub Worksheet_Change(ByVal Target As Range)"
-        lcExcelCode = lcExcelCode & vbCrLf & "If Not Intersect(Target, Range(" & Chr(34) & "A10:K" & dtRpt.Rows.Count + 5 & Chr(34) & ")) Is Nothing Then" & vbCrLf & "If Target.Cells.Count > 1 Then Exit Sub"
+        lcExcelCode = lcExcelCode & vbCrLf & "If Not Intersect(Target, Range(" & Chr(34) & "A10:K" & dtRpt.Rows.Count + 9 & Chr(34) & ")) Is Nothing Then" & vbCrLf & "If Target.Cells.Count > 1 Then Exit Sub"
         lcExcelCode = lcExcelCode & vbCrLf & "Range(Cells(Target.Row, 1), Cells(Target.Row, " & dtRpt.Columns.Count & ")).Font.Bold = False" & vbCrLf & "If Target.Value = " & Chr(34) & Chr(34) & " Then"
         lcExcelCode = lcExcelCode & vbCrLf & "Range(Cells(Target.Row, 1), Cells(Target.Row, " & dtRpt.Columns.Count & ")).Font.ColorIndex = 1" & vbCrLf & "Else"
         lcExcelCode = lcExcelCode & vbCrLf & "Range(Cells(Target.Row, 1), Cells(Target.Row, " & dtRpt.Columns.Count & ")).Font.ColorIndex = 5"

@@ -12,6 +12,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property ActiveWindow As New Window
         Public Property Visible As Boolean
         Public Property DisplayFullScreen As Boolean
+        Public Property DisplayAlerts As Boolean = True
 
         Public Sub New()
             Workbooks = New Workbooks()
