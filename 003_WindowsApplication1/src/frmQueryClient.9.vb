@@ -273,6 +273,9 @@ Partial Public Class frmQueryClient
                     .Cmdlg.CheckFileExists = False
                     .Cmdlg.CheckPathExists = True
                     Dim dResult As DialogResult = .Cmdlg.ShowDialog()
+                    If dResult <> DialogResult.OK Then
+                        Exit Sub
+                    End If
                 End With
 
                 If frmMenu.Cmdlg.FileName = "" Then
@@ -281,7 +284,9 @@ Partial Public Class frmQueryClient
                 apExcelpath = frmMenu.Cmdlg.FileName
 
                 ' Copy does not overwrite. An existing target throws and lands in ExceptionHandle.
-                File.Copy(apbtnDelCode, apExcelpath)
+                If Not String.Equals(Path.GetFullPath(apbtnDelCode), Path.GetFullPath(apExcelpath), StringComparison.OrdinalIgnoreCase) Then
+                    File.Copy(apbtnDelCode, apExcelpath)
+                End If
 
                 Dim dr2 As DialogResult = XtraMessageBox.Show(Me, "Recor(s) Exported successfully...", "Infinity - " & Me.Text, MessageBoxButtons.OK)
             Else
