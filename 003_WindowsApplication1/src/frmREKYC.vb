@@ -57,9 +57,9 @@ Public Class frmREKYC
             comboSource.Add(9, "Investment Object")
             comboSource.Add(10, "Segment Addition")
             comboSource.Add(11, "Nominee Details")
-            leRequestType.Properties.DisplayMember = "Name"
-            leRequestType.Properties.ValueMember = "id"
-            leRequestType.Properties.DataSource = comboSource
+            leRequestType.Properties.DisplayMember = "Value"
+            leRequestType.Properties.ValueMember = "Key"
+            leRequestType.Properties.DataSource = New List(Of KeyValuePair(Of Int32, String))(comboSource)
             '------------------------------
 
             Dim lsvalidate As String = loccmclsconn.CCMInitconnection(gaServerInfo(0), gsLoginUser, gsGroupCode)
@@ -346,9 +346,9 @@ Public Class frmREKYC
                 lcstrinsert = lcstrinsert + " (LayoutId"
                 lcstrinsert = lcstrinsert + ",DataField"
                 lcstrinsert = lcstrinsert + ",HeaderField)"
-                lcstrinsert = lcstrinsert + " values ('" + tcDataField.ToUpper.Replace("'", "''") + "'"
-                lcstrinsert = lcstrinsert + ","
-                lcstrinsert = lcstrinsert + "'" + gsLoginUser.ToUpper.Replace("'", "''") + "'"
+                lcstrinsert = lcstrinsert + " values ('" + moShortCutMenu.LayoutName.Replace("'", "''") + "'"
+                lcstrinsert = lcstrinsert + ",'" + tcDataField.ToUpper.Replace("'", "''") + "'"
+                lcstrinsert = lcstrinsert + ",'" + lcheaderField.Replace("'", "''") + "')"
                 If gsServiceType = "1" Then
                     gsRandomKey = CStr(Rnd())
                     lcstrinsert = lcstrinsert + " --" + gsRandomKey
@@ -384,7 +384,7 @@ Public Class frmREKYC
                 lcParaValue.Add("Columntype" + lccolumntype)
                 lcParaValue.Add("Layoutname" + moShortCutMenu.LayoutName)
                 lcParaValue.Add("wdith" + CStr(GrVwMain.Columns(tcDataField).Width))
-                lcParaValue.Add("Formcolumnname" & dtNewresult.Rows(0).Item("saveLayout"))
+                lcParaValue.Add("Formcolumnname" & If(dtNewresult.Rows.Count > 0, dtNewresult.Rows(0).Item("saveLayout"), ""))
                 Dim strInsertQuery As String
                 strInsertQuery = GetInsertQueryWithParaName("Up_griginsertLayouts", lcParaValue, gsLoginUser, gsGroupCode, gaServerInfo(0), 1)
 
