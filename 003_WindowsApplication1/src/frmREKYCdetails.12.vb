@@ -94,14 +94,16 @@ Partial Public Class frmREKYCdetails
             If mnCurrentPageIndex < mDtImage.Rows.Count Then
                 mlbRotated = True
                 Dim lcBytefile As Byte()
-                Dim ofilestream As New MemoryStream
+                Dim ofilestream As MemoryStream
                 ' Each row's IMAGE column must hold the raw image bytes, because it is read
                 ' straight into a Byte array.
                 lcBytefile = mDtImage.Rows(mnCurrentPageIndex).Item("IMAGE")
                 ' The stream is left open on purpose, because an Image created by FromStream needs
                 ' its stream for as long as the image is used.
                 ofilestream = New MemoryStream(lcBytefile)
+                Dim loOldImage As Drawing.Image = PctImage.Image
                 PctImage.Image = Image.FromStream(ofilestream)
+                If loOldImage IsNot Nothing Then loOldImage.Dispose()
                 ' Wrap to 0 after the last row so browsing cycles instead of running past the end.
                 If mnCurrentPageIndex = mDtImage.Rows.Count - 1 Then
                     mnCurrentPageIndex = 0
@@ -122,27 +124,27 @@ Partial Public Class frmREKYCdetails
             ' Matching uses exact type names, so each editor type needs its own check. Any other
             ' editor falls through to the recursion over its Controls.
             If e.GetType.FullName = "DevExpress.XtraEditors.TextEdit" Then
-                e.TabStop = p_ReadOnly
+                e.TabStop = Not p_ReadOnly
                 e.Properties.Readonly = p_ReadOnly
                 Exit Sub
             End If
             If e.GetType.FullName = "DevExpress.XtraEditors.MemoEdit" Then
-                e.TabStop = p_ReadOnly
+                e.TabStop = Not p_ReadOnly
                 e.Properties.Readonly = p_ReadOnly
                 Exit Sub
             End If
             If e.GetType.FullName = "DevExpress.XtraEditors.ComboBoxEdit" Then
-                e.TabStop = p_ReadOnly
+                e.TabStop = Not p_ReadOnly
                 e.Properties.Readonly = p_ReadOnly
                 Exit Sub
             End If
             If e.GetType.FullName = "DevExpress.XtraEditors.LookUpEdit" Then
-                e.TabStop = p_ReadOnly
+                e.TabStop = Not p_ReadOnly
                 e.Properties.Readonly = p_ReadOnly
                 Exit Sub
             End If
             If e.GetType.FullName = "DevExpress.XtraEditors.DateEdit" Then
-                e.TabStop = p_ReadOnly
+                e.TabStop = Not p_ReadOnly
                 e.Properties.Readonly = p_ReadOnly
                 Exit Sub
             End If
@@ -216,6 +218,12 @@ Partial Public Class frmREKYCdetails
                     loPreCon = connect_clock()
                 End If
                 WaitForm.Instance("IsPanelTransparent", Nothing) = True
+                Dim lcReqSeq As String = get_requestsequence()
+                If lcReqSeq Is Nothing Then
+                    CmdApprove.Enabled = True
+                    WaitForm.Instance("IsPanelTransparent", Nothing) = False
+                    Exit Sub
+                End If
                 Dim loAppInput As New ArrayList
                 With loAppInput
                     .Add("D")
@@ -226,9 +234,9 @@ Partial Public Class frmREKYCdetails
                     .Add("NEWPAN=" & cinputpan)
                     .Add("FATHNAME=" & gcUserId)
                     .Add("ISTEMP=" & "TRUE")
-                    ' The next sequence value travels under the DOB key. If the lookup fails, this
-                    ' becomes "DOB=" with nothing after it.
-                    .Add("DOB=" & get_requestsequence())
+                    ' The next sequence value travels under the DOB key. If the lookup returns no
+                    ' row, this becomes "DOB=" with nothing after it.
+                    .Add("DOB=" & lcReqSeq)
                     .Add("INCOMEGROUP=" & cIncomeGroup)
                     .Add("OCCUCODE=" & cOccupationCode)
                 End With
@@ -264,8 +272,7 @@ Partial Public Class frmREKYCdetails
                     ShowMessage(lcToken(0), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
 
                 End If
-                ' If anything above throws, the catch runs and these two steps are skipped, so the
-                ' button stays disabled and the wait form stays transparent.
+                ' If anything above throws, the catch below does these two steps instead.
                 CmdApprove.Enabled = True
                 WaitForm.Instance("IsPanelTransparent", Nothing) = False
             ElseIf lastropt = Windows.Forms.DialogResult.No Then
@@ -273,6 +280,8 @@ Partial Public Class frmREKYCdetails
             End If
         Catch ex As Exception
             CCMStrackcatch(ex, Me)
+            CmdApprove.Enabled = True
+            WaitForm.Instance("IsPanelTransparent", Nothing) = False
         End Try
     End Sub
 #Region "REE-KYC-REJECTION-REASON"
