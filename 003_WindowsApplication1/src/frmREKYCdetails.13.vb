@@ -162,6 +162,8 @@ Partial Public Class frmREKYCdetails
         Dim dataStream As Stream = response.GetResponseStream()
         Dim reader As StreamReader = New StreamReader(dataStream, System.Text.Encoding.UTF8)
         Dim responseFromServer As String = reader.ReadToEnd
+        reader.Close()
+        response.Close()
 
     End Sub
 
@@ -189,6 +191,8 @@ Partial Public Class frmREKYCdetails
                 newMail.Subject = mcemailsubject
                 newMail.Body = mcemailbody
                 sendMail.Send(newMail)
+                newMail.Dispose()
+                sendMail.Dispose()
             Else
                 Dim lclssendmail As Outlook.Application = New Outlook.Application()
                 Dim lclsMApItem As Object = lclssendmail.GetNamespace(clsCore.clsROCPromt("no62"))
@@ -198,6 +202,7 @@ Partial Public Class frmREKYCdetails
 
                 lclsoutlookmail.Subject = mcemailsubject
                 lclsoutlookmail.Body = mcemailbody
+                lclsoutlookmail.To = mcsendemailid
                 Dim lclsmailmsg As New System.Net.Mail.MailMessage()
 
                 lclsmailmsg.From = New System.Net.Mail.MailAddress(ModCore.MailFrom)
@@ -209,7 +214,7 @@ Partial Public Class frmREKYCdetails
 
 
             Dim mcsql As String = ""
-            mcsql = clsCore.clsROCPromt("no63") & mncommonclientnumber & clsCore.clsROCPromt("no64") & mcsendemailid & clsCore.clsROCPromt("no65") & 0 & clsCore.clsROCPromt("no66") & mcsubject & clsCore.clsROCPromt("no65") & 0 & clsCore.clsROCPromt("no68") & ModCore.mnuserid & clsCore.clsROCPromt("no67")
+            mcsql = clsCore.clsROCPromt("no63") & mncommonclientnumber & clsCore.clsROCPromt("no64") & mcsendemailid.Replace("'", "''") & clsCore.clsROCPromt("no65") & 0 & clsCore.clsROCPromt("no66") & mcsubject.Replace("'", "''") & clsCore.clsROCPromt("no65") & 0 & clsCore.clsROCPromt("no68") & ModCore.mnuserid & clsCore.clsROCPromt("no67")
             Dim ltempvar As Int32 = 0
             If ModCore.ENVIRONMENT = 1 Then
                 ModCore.mntemp = Rnd()
