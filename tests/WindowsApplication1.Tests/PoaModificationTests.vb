@@ -77,6 +77,20 @@ Public Class PoaModificationTests
         End Try
     End Sub
 
+    ''' <summary>A third holder whose first name is a blank space is no holder: Browse shows the two holders only, and the holder
+    ''' column offers those two.</summary>
+    <Fact>
+    Public Sub BrowseLeavesOutAHolderWhoseNameIsBlank()
+        Dim opened = OpenedWithClient(Sub() OtherMastersTests.Rows("UPDATE zensatro.tblcdslclstholder SET cthfirstname = :a WHERE ncommonclientnumber = :b", " ", 15201))
+        Try
+            Assert.Equal({"1", "2"}, Cells(Grid(opened.Screen, "grvwcdslholder"), "NHOLDERNO").OrderBy(Function(x) x))
+            Assert.Equal(2, CType(Field(opened.Screen, "repolecdslholder"), DevExpress.XtraEditors.Repository.RepositoryItemComboBox).Items.Count)
+        Finally
+            OtherMastersTests.Leave(opened)
+            OtherMastersTests.Rows("UPDATE zensatro.tblcdslclstholder SET cthfirstname = NULL WHERE ncommonclientnumber = :a", 15201)
+        End Try
+    End Sub
+
     ''' <summary>Edit, then a master POA assigned to the second holder in a new grid row (its POA fields filled as the
     ''' master POA column is left), saved through the file sent by FTP and the save procedure, and read back.</summary>
     <Fact>
