@@ -180,7 +180,7 @@ Partial Public Class frmNomineeDetails
         ' Each branch below reads words(length), so the returned value must not exceed the last
         ' index of words. This handler has no Try. For "RAM KUMAR SHARMA" with length 2, first is
         ' RAM, middle is KUMAR and last is SHARMA. With length 3 and "A B C D", the middle is "B
-        ' C". A value above 4 leaves the CDSL name fields unchanged.
+        ' C". A value of 4 or more puts every word between the first and the last into the middle.
         length = ExtractFirstMiddleLastName(ctxtldshnomname.Text.Trim())
         ' The split is on single spaces, so two spaces in a row give an empty entry in words.
         Dim words As String() = txt.Split(New Char() {" "c})
@@ -206,10 +206,10 @@ Partial Public Class frmNomineeDetails
                     ctxtcdsl2ndnomfirstname.Text = words(0)
                     ctxtcdsl2ndnommiddlename.Text = String.Join(" ", words(1), words(2))
                     ctxtcdsl2ndnomlastname.Text = words(3)
-                ElseIf (length = 4) Then
+                ElseIf (length >= 4) Then
                     ctxtcdsl2ndnomfirstname.Text = words(0)
-                    ctxtcdsl2ndnommiddlename.Text = String.Join(" ", words(1), words(2), words(3))
-                    ctxtcdsl2ndnomlastname.Text = words(4)
+                    ctxtcdsl2ndnommiddlename.Text = String.Join(" ", words, 1, length - 1)
+                    ctxtcdsl2ndnomlastname.Text = words(length)
 
                 End If
             Case 5
@@ -232,10 +232,10 @@ Partial Public Class frmNomineeDetails
                     ctxtcdsl2ndnomfirstname.Text = words(0)
                     ctxtcdsl2ndnommiddlename.Text = String.Join(" ", words(1), words(2))
                     ctxtcdsl2ndnomlastname.Text = words(3)
-                ElseIf (length = 4) Then
+                ElseIf (length >= 4) Then
                     ctxtcdsl2ndnomfirstname.Text = words(0)
-                    ctxtcdsl2ndnommiddlename.Text = String.Join(" ", words(1), words(2), words(3))
-                    ctxtcdsl2ndnomlastname.Text = words(4)
+                    ctxtcdsl2ndnommiddlename.Text = String.Join(" ", words, 1, length - 1)
+                    ctxtcdsl2ndnomlastname.Text = words(length)
 
                 End If
                 ctxtnsdl2ndnomname.Text = sender.Text
@@ -338,10 +338,10 @@ Partial Public Class frmNomineeDetails
                     ctxtcdsl2ndnmguarfirstname.Text = words(0)
                     ctxtcdsl2ndnmguarmiddlename.Text = String.Join(" ", words(1), words(2))
                     ctxtcdsl2ndnmguarlastname.Text = words(3)
-                ElseIf (length = 4) Then
+                ElseIf (length >= 4) Then
                     ctxtcdsl2ndnmguarfirstname.Text = words(0)
-                    ctxtcdsl2ndnmguarmiddlename.Text = String.Join(" ", words(1), words(2), words(3))
-                    ctxtcdsl2ndnmguarlastname.Text = words(4)
+                    ctxtcdsl2ndnmguarmiddlename.Text = String.Join(" ", words, 1, length - 1)
+                    ctxtcdsl2ndnmguarlastname.Text = words(length)
 
                 End If
             Case 5
@@ -364,10 +364,10 @@ Partial Public Class frmNomineeDetails
                     ctxtcdsl2ndnmguarfirstname.Text = words(0)
                     ctxtcdsl2ndnmguarmiddlename.Text = String.Join(" ", words(1), words(2))
                     ctxtcdsl2ndnmguarlastname.Text = words(3)
-                ElseIf (length = 4) Then
+                ElseIf (length >= 4) Then
                     ctxtcdsl2ndnmguarfirstname.Text = words(0)
-                    ctxtcdsl2ndnmguarmiddlename.Text = String.Join(" ", words(1), words(2), words(3))
-                    ctxtcdsl2ndnmguarlastname.Text = words(4)
+                    ctxtcdsl2ndnmguarmiddlename.Text = String.Join(" ", words, 1, length - 1)
+                    ctxtcdsl2ndnmguarlastname.Text = words(length)
 
                 End If
                 ctxtnsdl2ndnomguarname.Text = sender.Text
