@@ -253,6 +253,8 @@ nextnominee:
             End If
         Catch ex As System.Exception
             Call sp_ErrorModuleNew(ex, Nothing)
+        Finally
+            frmcommonsearch.Dispose()
         End Try
 
     End Sub
@@ -301,7 +303,7 @@ nextnominee:
                     Exit Try
                 End If
 
-                Dim frmcommonsearch1 As New frmCommonSearch
+                Dim frmcommonsearch1 As frmCommonSearch = frmcommonsearch
                 pcstr = ""
 
 
@@ -395,6 +397,8 @@ nextnominee:
             Catch ex As System.Exception
                 Call sp_ErrorModuleNew(ex, Nothing)
                 Exit Try
+            Finally
+                frmcommonsearch.Dispose()
             End Try
         Catch ex As System.Exception
             Call sp_ErrorModuleNew(ex, Nothing)
