@@ -137,12 +137,12 @@ Partial Public Class FrmClientMaster_New
 
                     CType(loUsrCDSLDetails.grvwcdslnominee.Columns(W32.W32CDSLNominee.SurName.Column), GridColumn).ColumnEdit = Me.repolenomlname
                 ElseIf MDIChildrenClass = ListMDIChildrens.frmCDSLNewNomineeGuardianDetails.Name Then
-                    Me.repolenomlname.CharacterCasing = CharacterCasing.Upper
-                    Me.repolenomlname.MaxLength = 30
-                    Me.repolenomlname.Tag = FieldLength100
-                    Me.repolenomlname.Name = W32.W32CDSLNominee.SurName.Name
+                    Me.repolenomguarlname.CharacterCasing = CharacterCasing.Upper
+                    Me.repolenomguarlname.MaxLength = 30
+                    Me.repolenomguarlname.Tag = FieldLength100
+                    Me.repolenomguarlname.Name = W32.W32CDSLNominee.GNMSurName.Name
 
-                    CType(loUsrCDSLDetails.grvwcdslnmguardian.Columns(W32.W32CDSLNominee.GNMSurName.Column), GridColumn).ColumnEdit = Me.repolenomlname
+                    CType(loUsrCDSLDetails.grvwcdslnmguardian.Columns(W32.W32CDSLNominee.GNMSurName.Column), GridColumn).ColumnEdit = Me.repolenomguarlname
                 End If
 
             Case W32.W32CDSLNominee.Line1.Value
