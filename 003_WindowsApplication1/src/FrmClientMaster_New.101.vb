@@ -53,7 +53,7 @@ Partial Public Class FrmClientMaster_New
                 Exit Sub
             End If
 
-            If sender.Checked = CheckState.Checked Then
+            If CBool(sender.Checked) Then
 
 
                 ' The source is the general info of gfrmClientMaster, not this form's own
@@ -108,7 +108,7 @@ Partial Public Class FrmClientMaster_New
                 Exit Sub
             End If
 
-            If sender.Checked = CheckState.Checked Then
+            If CBool(sender.Checked) Then
 
 
                 Me.loUsrCDSLDetails.grvwcdslnominee.SetRowCellValue(intfocusrow, "GCORRELINE1", gfrmClientMaster.loUsrGenInfo.ctxtGencorreline1.Text)
@@ -162,7 +162,7 @@ Partial Public Class FrmClientMaster_New
 
             End If
 
-            If sender.Checked = CheckState.Checked Then
+            If CBool(sender.Checked) Then
 
 
                 Me.loUsrCDSLDetails.grvwcdslnominee.SetRowCellValue(intfocusrow, "GCORRELINE1", gfrmClientMaster.loUsrGenInfo.ctxtGenpermline1.Text)
