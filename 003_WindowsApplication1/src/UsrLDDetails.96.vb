@@ -46,7 +46,7 @@ Partial Public Class UsrLDDetails
                     Dim res As Boolean = grvwldnominee.UpdateCurrentRow()
 
                     ' Set the focus to the new row after adding it
-                    grvwldnominee.FocusedRowHandle = grvwldnominee.RowCount
+                    grvwldnominee.FocusedRowHandle = grvwldnominee.RowCount - 1
 
                     ' Set the initial values for specific cells in the new row
                     grvwldnominee.SetRowCellValue(grvwldnominee.FocusedRowHandle, "ModFlg", 0)
@@ -98,10 +98,10 @@ Partial Public Class UsrLDDetails
                         Dim existingId As String
                         Dim alreadyAdded As Boolean = False
                         For k As Integer = 0 To grvwldnmguardian.RowCount - 1
-                            existingId = CStr(grvwldnmguardian.GetRowCellValue(k, "IDgd"))
+                            existingId = Convert.ToString(grvwldnmguardian.GetRowCellValue(k, "IDgd"))
                             ' The search stops at the first guardian carrying this ID, so pressing
                             ' Enter again adds no second guardian row for the same nominee.
-                            If CDbl(existingId) = newId Then
+                            If IsNumeric(existingId) AndAlso CDbl(existingId) = newId Then
                                 alreadyAdded = True
                                 Exit For
                             End If
@@ -114,7 +114,7 @@ Partial Public Class UsrLDDetails
                             newId = CInt(grvwldnominee.GetRowCellValue(i, "i$no$gd").ToString)
                             grvwldnmguardian.AddNewRow()
                             Dim resa As Boolean = grvwldnmguardian.UpdateCurrentRow()
-                            grvwldnmguardian.FocusedRowHandle = grvwldnmguardian.RowCount
+                            grvwldnmguardian.FocusedRowHandle = grvwldnmguardian.RowCount - 1
 
                             grvwldnmguardian.SetRowCellValue(grvwldnmguardian.FocusedRowHandle, "ModFlg", 0)
                             grvwldnmguardian.SetRowCellValue(grvwldnmguardian.FocusedRowHandle, "IDgd", newId)
