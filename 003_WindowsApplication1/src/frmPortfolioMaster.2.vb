@@ -21,8 +21,8 @@ Public Class frmPortfolioMaster
 
     Private IsExiting As Boolean
     Public Sub New()
-        ' The wait form is shown before the controls are built. It is turned off only at the end
-        ' of the Load try block.
+        ' The wait form is shown before the controls are built. It is turned off at the end
+        ' of the Load try block, or in its catch.
         WaitForm.Instance("Loading...", Me) = True
         InitializeComponent()
     End Sub
@@ -36,7 +36,6 @@ Public Class frmPortfolioMaster
         ' KeyPreview is on, so Escape reaches the form even while a text box has focus.
         If e.KeyChar = Chr(Keys.Escape) Then
 
-            mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -83,6 +82,7 @@ Public Class frmPortfolioMaster
             Next
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             Dim lnErrLine As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
@@ -418,9 +418,8 @@ Public Class frmPortfolioMaster
             End If
         ElseIf lcsaveact = vbNo Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' This must run before mCucat is overwritten. Only an add keeps the code box editable.
+            ' Only an add keeps the code box editable.
             ctxtPortfolioCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf lcsaveact = vbCancel Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
@@ -527,7 +526,7 @@ Public Class frmPortfolioMaster
         Dim lnRowHandle As Integer
         lnRowHandle = grVwPortfolioMaster.GetFocusedDataSourceRowIndex
 
-        If (lnRowHandle > 0) Then
+        If (lnRowHandle >= 0) Then
             DNFillDisplay.Position = grVwPortfolioMaster.GetFocusedDataSourceRowIndex
             DisplayRecords(moDataTable.Rows(lnRowHandle)(0).ToString)
         End If
@@ -550,6 +549,7 @@ Public Class frmPortfolioMaster
             ' forward like the navigator.
             If mCucat = "I" Or mCucat = "U" Then
                 If e.KeyCode = Keys.Escape Then
+                    e.SuppressKeyPress = True
                     RaiseEvent frmRefresh()
                 End If
             Else

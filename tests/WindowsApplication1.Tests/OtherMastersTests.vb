@@ -307,6 +307,7 @@ Public Class OtherMastersTests
     <InlineData("mnuCouriermast", "frmCourierMaster", "ctxtCourierCode", "ctxtCourierName", "select initcap(ccouriername) from tblcourier where ccouriercode = 'MID'")>
     <InlineData("mIntroducer", "frmIntroducerInfo", "ctxtIntroducerCode", "ctxtIntroducerName", "select cintroducername from tblintroducer where cintroducercode = 'MID'")>
     <InlineData("mnuNorbenoState", "frmNORBENOStateMast", "ctxtStateCode", "ctxtStateName", "select cstatename from tblnorbenostate where cstatecode = 'MID'")>
+    <InlineData("mnuPortfolioMaster", "frmPortfolioMaster", "ctxtPortfolioCode", "ctxtPortfolioDesc", "select cportfoliodesc from tblclportfoliomast where cportfoliocode = 'MID'")>
     Public Sub SaveAnsweredNoThenYesAddsTheRecord(item As String, screenName As String, codeBox As String, descBox As String, stored As String)
         Dim opened = Me.Opened(item, screenName)
         Try
