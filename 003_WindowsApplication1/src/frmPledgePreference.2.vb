@@ -58,7 +58,7 @@ Partial Public Class frmPledgePreference
             grConFirmDetail.DataSource = Nothing
             dnFillDisplay.Enabled = False
             ctxtBOName.Enabled = False
-            ' The firm box that a refresh after a save hid takes the new account's firms.
+            ' The firm box takes the new account's firms.
             ccboFirmnumber.Visible = True
             ccboFirmnumber.Focus()
         Catch lopExp As Exception
@@ -410,14 +410,13 @@ Partial Public Class frmPledgePreference
             dnFillDisplay.Enabled = True
             If mcboid = "" Then
                 ' Reads the row at the restored position. If the list is empty, for example after
-                ' deleting the only entry, this indexing throws and the error goes to
-                ' CatchOperations.
-                DisplayRecords(moDatatable.Rows(dnFillDisplay.Position)(0).ToString(), moDatatable.Rows(dnFillDisplay.Position)(1).ToString())
+                ' deleting the only entry, nothing is shown.
+                If moDatatable.Rows.Count > 0 Then DisplayRecords(moDatatable.Rows(dnFillDisplay.Position)(0).ToString(), moDatatable.Rows(dnFillDisplay.Position)(1).ToString())
             Else
                 DisplayRecords(mcboid, "")
             End If
-            ' After a refresh the DP ID combo stays hidden in this method.
-            Me.ccboFirmnumber.Visible = False
+            ' After a refresh the DP ID combo shows the record's DP ID.
+            Me.ccboFirmnumber.Visible = True
             grvwFirmDetail.OptionsBehavior.Editable = False
         Catch lopexp As Exception
             CatchOperations(lopexp, Me)
