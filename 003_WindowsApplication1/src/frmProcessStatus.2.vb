@@ -34,10 +34,9 @@ Public Class frmProcessStatus
             ctxtErrorRec.Text = IIf(gnErrorRec = 0, "", gnErrorRec.ToString)
             gnPercError = (gnErrorRec) / gnTotalRec * 100
             ctxtPercError.Text = gnPercError
-            ' With one record the test is gnRecOver + 1 >= 1, which holds for any gnRecOver of 0
-            ' or more, so the form closes on the first tick.
+            ' With one record the form closes once that record is over, as with any other count.
             If gnTotalRec = 1 Then
-                If gnTotalRec <= gnRecOver + 1 Then
+                If gnTotalRec <= gnRecOver Then
                     Me.Close()
                 End If
             Else

@@ -69,6 +69,14 @@ Public Class LettersTests
             tick.Invoke(status, {status, EventArgs.Empty})
             Assert.False(status.Visible)
         End Using
+        ' A run of one record keeps the window open while that record is being processed.
+        counters.GetField("gnTotalRec").SetValue(Nothing, 1)
+        counters.GetField("gnRecOver").SetValue(Nothing, 0)
+        Using status As New WindowsApplication1.frmProcessStatus()
+            LoginTests.Answering(Sub() status.Show())
+            GetType(WindowsApplication1.frmProcessStatus).GetMethod("tmProcess_Tick", Hidden).Invoke(status, {status, EventArgs.Empty})
+            Assert.True(status.Visible)
+        End Using
     End Sub
 
     ''' <summary>The report and letter list (frmViewReport) shows the letters with their shortcut keys; a double click on
