@@ -131,14 +131,19 @@ Partial Public Class frmProductSchemeMaster
                     mCucat = ""
                 End If
             ElseIf lcAction = MsgBoxResult.No Then
-                'No Changes should be made
-                mCucat = "U"
+                'No Changes should be made; an add stays an add, with its code box open
+                If mCucat <> "I" Then mCucat = "U"
                 moLdcommFunc.LD_EnableChange(Me, True)
-                ctxtProductCode.Enabled = False
+                ctxtProductCode.Enabled = (mCucat = "I")
             ElseIf lcAction = MsgBoxResult.Cancel Then
                 'cancel and undo the changes to previous values in the save
                 mCucat = ""
                 moLdcommFunc.LD_EnableChange(Me, False)
+                grvwTradePlatform.OptionsBehavior.Editable = False
+                grvwDpscheme.OptionsBehavior.Editable = False
+                grvwCharge.OptionsBehavior.Editable = False
+                grvwEmail.OptionsBehavior.Editable = False
+                grvwSms.OptionsBehavior.Editable = False
                 ' Items are reached late-bound, so every bar item must expose name and enabled.
                 ' Only Save is disabled; all other buttons are enabled.
                 For Each cobjbutton As Object In brMainMenu.Items
