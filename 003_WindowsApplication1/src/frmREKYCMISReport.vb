@@ -497,7 +497,7 @@ Public Class frmREKYCMISReport
             pccolumnexpression += "columnexpression"
             pccolumnexpression += "  from sa_column_management"
             pccolumnexpression += ""
-            pccolumnexpression += " where lower(columnnamer) = '" + pcColumnName.ToUpper.Replace("'", "''") + "'"
+            pccolumnexpression += " where lower(columnnamer) = '" + pcColumnName.ToLower.Replace("'", "''") + "'"
             pccolumnexpression += ""
             pccolumnexpression += "   and upper(triggeredby) = '" + gcUser.ToUpper.Replace("'", "''") + "'"
 
@@ -539,7 +539,7 @@ Public Class frmREKYCMISReport
             paramList.Add("" + pcSummDispText)
             paramList.Add("" + moShortCutMenu.LayoutName)
             paramList.Add("" + CStr(GrVwMain.Columns(pcColumnName).Width))
-            paramList.Add("" & mdtTemp.Rows(0).Item(""))
+            paramList.Add("" & If(mdtTemp.Rows.Count > 0, mdtTemp.Rows(0).Item(""), ""))
 
             Dim tmpaftrdecrypt As String = CStr(fnExecuteStoreProcedure("SP_SA_USER_MENU_LAYOUT", paramList, gcUser, gcPassword, gcServer(0), 1L))
             If tmpaftrdecrypt.Substring(0, 2) <> "OK" Then
@@ -551,9 +551,9 @@ Public Class frmREKYCMISReport
             Dim diagresu As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(tmpaftrdecrypt.Substring(2), "" + Text, MessageBoxButtons.OK)
 
 
-            GrVwMain.SaveLayoutToXml(getXmlFolderPath + "\" + Me.Text + "_Grid_Layout_", OptionsLayoutBase.FullLayout)
+            GrVwMain.SaveLayoutToXml(getXmlFolderPath + "\" + (Me.Text.Replace(" ", "").Trim + "_Grid_Layout_").Replace("\", " "), OptionsLayoutBase.FullLayout)
             Dim lnresult As Boolean
-            lnresult = updateUserlayout(7, Me.Text + "_Grid_Layout_", moShortCutMenu.LayoutName, moShortCutMenu.IsDefaultLayout)
+            lnresult = updateUserlayout(7, Me.Text.Replace(" ", "").Trim + "_Grid_Layout_", moShortCutMenu.LayoutName, moShortCutMenu.IsDefaultLayout)
 
         Catch ex As Exception
             errormessage(ex, Me)
