@@ -60,7 +60,7 @@ Partial Public Class frmNomineeDetails
                         ' The new row is committed before it is focused, so the values below go to
                         ' a stored row handle.
                         grvwcdslnominee.UpdateCurrentRow()
-                        grvwcdslnominee.FocusedRowHandle = grvwcdslnominee.RowCount
+                        grvwcdslnominee.FocusedRowHandle = grvwcdslnominee.RowCount - 1
                         ' New rows get iseditable = 0 and a generated serial number.
                         grvwcdslnominee.SetRowCellValue(grvwcdslnominee.FocusedRowHandle, "iseditable", 0)
                         grvwcdslnominee.SetRowCellValue(grvwcdslnominee.FocusedRowHandle, "srno", newSerialNumber)
@@ -108,7 +108,7 @@ Partial Public Class frmNomineeDetails
 
 
                         For i As Integer = 0 To grvwcdslnmguardian.RowCount - 1
-                            serialNumber = grvwcdslnmguardian.GetRowCellValue(i, "srno")
+                            serialNumber = grvwcdslnmguardian.GetRowCellValue(i, "srno").ToString()
                             ' If a guardian row already carries this nominee's srno, the nominee
                             ' is skipped, so Enter gives each current nominee at most one guardian
                             ' row.
@@ -127,7 +127,7 @@ Partial Public Class frmNomineeDetails
 
                         grvwcdslnmguardian.AddNewRow()
                         Dim pnbResult As Boolean = grvwcdslnmguardian.UpdateCurrentRow()
-                        grvwcdslnmguardian.FocusedRowHandle = grvwcdslnmguardian.RowCount
+                        grvwcdslnmguardian.FocusedRowHandle = grvwcdslnmguardian.RowCount - 1
 
                         grvwcdslnmguardian.SetRowCellValue(grvwcdslnmguardian.FocusedRowHandle, "iseditable", 0)
                         ' The guardian takes the nominee's srno instead of a new number.
