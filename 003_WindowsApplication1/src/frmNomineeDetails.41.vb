@@ -62,7 +62,7 @@ Partial Public Class frmNomineeDetails
             cmdheader += LDcommonFunctions.strsele_eid
             cmdheader += LDcommonFunctions.strfrom_CCM_GID_CUSTOMER_NSDLNOMINEE
             ' The closing "'" pairs with a quote that stwhere_Nc_cus_id must leave open.
-            cmdheader = cmdheader & LDcommonFunctions.stwhere_Null_delflg + LDcommonFunctions.stwhere_Nc_cus_id & ssid & "'"
+            cmdheader = cmdheader & LDcommonFunctions.stwhere_Null_delflg + LDcommonFunctions.stwhere_Nc_cus_id & ccomclno & "'"
 
 
             ' Option Compare Text makes this test case-insensitive, so "n" also takes this branch.
@@ -142,7 +142,7 @@ Partial Public Class frmNomineeDetails
             cmdheader += LDcommonFunctions.strsele_cIncomeRange_guardian
             cmdheader += LDcommonFunctions.strfrom_CCM_GID_CUSTOMER_GUARDIAN
             ' The closing "'" pairs with a quote that stwhere_Nc_cus_id must leave open.
-            cmdheader = cmdheader & LDcommonFunctions.stwhere_Null_delflg + LDcommonFunctions.stwhere_Nc_cus_id & ssid & "'"
+            cmdheader = cmdheader & LDcommonFunctions.stwhere_Null_delflg + LDcommonFunctions.stwhere_Nc_cus_id & ccomclno & "'"
 
 
             ' Option Compare Text makes this test case-insensitive, so "n" also takes this branch.
