@@ -278,10 +278,11 @@ Public Class frmNSDLPOAModification
             ' (6, 7, 2) as vbYes, vbNo and vbCancel, which is why the comparisons below match.
             str = XtraMessageBox.Show("Do You Want To Save", "ZENSATRO - " + Me.Text, MessageBoxButtons.YesNoCancel)
             If str = vbYes Then
-                ' ddyyyyHHss is day, four-digit year, 24-hour hour and second. Day 07, hour 15,
-                ' second 45 gives "NSDLMod07<yyyy>1545". lcappendext is empty, so there is no
-                ' extension. Append is False, so an existing file with that name is replaced.
-                lcfilename = "\" + "NSDLMod" + Now.ToString("ddyyyyHHss") + lcappendext
+                ' ddMMyyyyHHmmss is day, month, four-digit year, 24-hour hour, minute and second.
+                ' Day 07, month 03, hour 15, minute 20, second 45 gives "NSDLMod0703<yyyy>152045".
+                ' lcappendext is empty, so there is no extension. Append is False, so an existing
+                ' file with that name is replaced.
+                lcfilename = "\" + "NSDLMod" + Now.ToString("ddMMyyyyHHmmss") + lcappendext
                 sw = New StreamWriter(gcLocalOutPutFolder + lcfilename, False, Encoding.Default)
                 ' Pushes the value still in the active cell editor into the row. Without this, the
                 ' last cell typed would not reach the file.
@@ -448,7 +449,7 @@ Public Class frmNSDLPOAModification
         moLDToolBar.LD_ToolBar(Me, brMainMenu, Bar1, larrList)
         repolensdladddel.NullText = "" : repolensdlholder.NullText = "" : repolensdlpoaid.NullText = "" : repolensdlpoatype.NullText = ""
         ' Runs before any client is shown, so the holder names are still empty here and the holder
-        ' list gets only "01". Nothing else in this class rebuilds that list.
+        ' list gets only "01". showClientDetails rebuilds that list once a client is loaded.
         SetRepoGridLookupEdit("repolensdladddel")
         SetRepoGridLookupEdit("repolensdlholder")
         SetRepoGridLookupEdit("repolensdlpoatype")
@@ -601,6 +602,7 @@ Public Class frmNSDLPOAModification
                 ctxtBOID.Text = ldt.Rows(0)("CCLIENTBOID").ToString
                 ctxtSecondHolderName.Text = ldt.Rows(0)("CSHFIRSTNAME").ToString
                 ctxtThirdHolderName.Text = ldt.Rows(0)("CTHFIRSTNAME").ToString
+                SetRepoGridLookupEdit("repolensdlholder")
                 ctxtClientCode.Enabled = False
                 ctxtClientCode.Enabled = False
                 ctxtLDcode.Enabled = False
@@ -630,7 +632,8 @@ Public Class frmNSDLPOAModification
         lcSQL = lcSQL & " TBLNSDLCLDETAILS.CMOBILENUMBERFAMILYFLAG"
         lcSQL = lcSQL & " from  TBLNSDLCLPOA,TBLNSDLCLDETAILS,tblclmast"
         lcSQL = lcSQL & " where TBLNSDLCLDETAILS.NCOMMONCLIENTNUMBER =  '" & Replace(mnNewCommonClientnumber, "'", "''") & "' "
-        lcSQL = lcSQL & " and TBLNSDLCLDETAILS.NCOMMONCLIENTNUMBER=TBLNSDLCLDETAILS.NCOMMONCLIENTNUMBER"
+        lcSQL = lcSQL & " and TBLNSDLCLPOA.NCOMMONCLIENTNUMBER(+)=TBLNSDLCLDETAILS.NCOMMONCLIENTNUMBER"
+        lcSQL = lcSQL & " and tblclmast.ncommonclientnumber=TBLNSDLCLDETAILS.NCOMMONCLIENTNUMBER"
         ldt = ModDataCall.LD_DataTable(lcSQL, gcUserId, gcUserPass, gcDataString(0), lcerrstr)
         If ldt IsNot Nothing AndAlso ldt.Rows.Count > 0 Then
             mnCommonClientnumber = ldt.Rows(0)("NCOMMONCLIENTNUMBER").ToString
@@ -672,7 +675,7 @@ Public Class frmNSDLPOAModification
         lcSQL = lcSQL & "where TBLNSDLCLPOA.NCOMMONCLIENTNUMBER= " & mnCommonClientnumber & " "
         lcSQL = lcSQL & "and tblNsdlclpoa.cPoatype = tblNsdlpoa.cPoaidtype(+)"
         lcSQL = lcSQL & "and tblNsdlclpoa.cPoaid = tblNsdlpoa.cPoaid(+)"
-        lcSQL = lcSQL & "and tblNsdlpoa.cSignatoryid = '00000000'"
+        lcSQL = lcSQL & "and tblNsdlpoa.cSignatoryid(+) = '00000000'"
         lcSQL = lcSQL & "ORDER BY TBLNSDLCLPOA.CHOLDERFLAG "
         ldt = ModDataCall.LD_DataTable(lcSQL, gcUserId, gcUserPass, gcDataString(0), lcerrstr)
         If Not ldt Is Nothing Then
@@ -924,11 +927,14 @@ Public Class frmNSDLPOAModification
                 If ValidateEntry("NSDLPOA", grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOAID").ToString) Then
                     grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOANAME", mcNSDLPOAName)
                 End If
-                grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "DCREATIONDATE", Format(Now, "dd/MM/yyyy"))
+                If Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "DCREATIONDATE")).Trim = "" Then
+                    grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "DCREATIONDATE", Format(Now, "dd/MM/yyyy"))
+                End If
             Else
                 If Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CADDDELFLAG")) <> "" Then
                     grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "ADDEL", grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CADDDELFLAG").ToString.Substring(0, 1))
-                ElseIf Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOATYPE")) <> "" Then
+                End If
+                If Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOATYPE")) <> "" Then
                     grvwnsdlpoadet.SetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "POATYPE", grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "CPOATYPE").ToString.Substring(0, 1))
                 End If
             End If

@@ -39,6 +39,8 @@ Public Class NsdlPoaCommodityTests
             OtherMastersTests.Click(screen, "Browse", pick:="NSDLPOA1")
             Assert.Equal("NSDLPOA1", CType(OtherMastersTests.Member(screen, "ctxtClientCode"), Control).Text)
             Assert.Equal("SECOND HOLDER", CType(OtherMastersTests.Member(screen, "ctxtSecondHolderName"), Control).Text)
+            ' The holder list offers the client's two holders.
+            Assert.Equal(2, CType(screen.GetType().GetField("repolensdlholder", Any).GetValue(screen), DevExpress.XtraEditors.Repository.RepositoryItemComboBox).Items.Count)
             Assert.Equal("9800015301", CType(OtherMastersTests.Member(screen, "ctxtNSDLMobile"), Control).Text)
             Dim view = CType(OtherMastersTests.Member(screen, "grvwnsdlpoadet"), DevExpress.XtraGrid.Views.Grid.GridView)
             Assert.Equal("POACOR01", CStr(view.GetRowCellValue(0, "CPOAID")))
@@ -169,6 +171,22 @@ Public Class NsdlPoaCommodityTests
             Assert.Equal("", Convert.ToString(view.GetRowCellValue(1, "CPOANAME")))
         Finally
             OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Browse lists a client's POA row whose POA id the POA master lacks.</summary>
+    <Fact>
+    Public Sub NsdlPoaModificationListsAPoaTheMasterLacks()
+        Dim opened = OtherMastersTests.Opened("mnuNSDLPOAmod", "frmNSDLPOAModification")
+        Try
+            SeededNsdlClient()
+            OtherMastersTests.Rows("insert into tblnsdlclpoa values (:a, :b, :c, :d, :e, :f, :g, null)", 15301, "IN300000", "S", "A", "I", "POAXXX99", New Date(2025, 6, 1))
+            OtherMastersTests.Click(opened.Screen, "Browse", pick:="NSDLPOA1")
+            Dim view = CType(OtherMastersTests.Member(opened.Screen, "grvwnsdlpoadet"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Assert.Equal({"POACOR01", "POAXXX99"}, Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, "CPOAID"))))
+        Finally
+            OtherMastersTests.Leave(opened)
+            SeededNsdlClient()
         End Try
     End Sub
 
