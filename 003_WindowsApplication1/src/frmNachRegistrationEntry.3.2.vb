@@ -205,11 +205,11 @@ Partial Public Class frmNachRegistrationEntry
                 arrPara.Add("icutilitycode¥I¥C¥" & ctxtUtilityCode.Text.Trim())
                 arrPara.Add("icsponserbankcode¥I¥C¥" & ctxtSponserBankCode.Text.Trim())
                 arrPara.Add("inamount¥I¥C¥" & ctxtAmount.Text.Trim())
-                ' This keeps the first ten characters of the displayed text. With a dd/MM/yyyy
-                ' display format, a value that also shows a time keeps only the date part. Empty
-                ' text has fewer than ten characters, so Substring throws.
-                arrPara.Add("idstartdate¥I¥C¥" & ddpstartdate.Text.ToString.Substring(0, 10))
-                arrPara.Add("idenddate¥I¥C¥" & ddpenddate.Text.ToString.Substring(0, 10))
+                ' This keeps at most the first ten characters of the displayed text. With a
+                ' dd/MM/yyyy display format, a value that also shows a time keeps only the date
+                ' part. Empty text is sent empty, and the procedure stores no date.
+                arrPara.Add("idstartdate¥I¥C¥" & Microsoft.VisualBasic.Left(ddpstartdate.Text.ToString, 10))
+                arrPara.Add("idenddate¥I¥C¥" & Microsoft.VisualBasic.Left(ddpenddate.Text.ToString, 10))
                 arrPara.Add("icfrequency¥I¥C¥" & leFrequency.EditValue)
                 arrPara.Add("icdebittype¥I¥C¥" & leDebitType.EditValue)
                 ' Both reference numbers are sent exactly as typed, without trimming.
@@ -277,10 +277,9 @@ Partial Public Class frmNachRegistrationEntry
                 ctxtUtilityCode.Text = lcdtClientdets.Rows(0)("CUTILITYCODE").ToString()
                 ctxtSponserBankCode.Text = lcdtClientdets.Rows(0)("CSPONSERBANKCODE").ToString()
                 ctxtAmount.Text = lcdtClientdets.Rows(0)("NAMOUNT").ToString()
-                ' A null start or end date raises an exception here. CatchOperations handles it,
-                ' and the fields after this line stay unfilled.
-                ddpstartdate.DateTime = lcdtClientdets.Rows(0)("DSTARTDATE")
-                ddpenddate.DateTime = lcdtClientdets.Rows(0)("DENDDATE")
+                ' A null start or end date clears the date box.
+                If Not IsDBNull(lcdtClientdets.Rows(0)("DSTARTDATE")) Then ddpstartdate.DateTime = lcdtClientdets.Rows(0)("DSTARTDATE") Else ddpstartdate.EditValue = Nothing
+                If Not IsDBNull(lcdtClientdets.Rows(0)("DENDDATE")) Then ddpenddate.DateTime = lcdtClientdets.Rows(0)("DENDDATE") Else ddpenddate.EditValue = Nothing
                 leFrequency.EditValue = lcdtClientdets.Rows(0)("CFREQUENCY")
                 leDebitType.EditValue = lcdtClientdets.Rows(0)("CDEBITTYPE").ToString()
                 ctxtrefno1.Text = lcdtClientdets.Rows(0)("CREFNO1").ToString()

@@ -201,6 +201,22 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
+    ''' <summary>Browse shows a NACH mandate that has no start or end date whole, the fields after the dates too.</summary>
+    <Fact>
+    Public Sub NachRegistrationShowsAMandateWithoutDates()
+        LdClient(92703, "NACH28")
+        Execute("insert into tblnachregentry (ncommonclientnumber, cucccode, cstatus, cstatusremark) values (92703, 'NACH28', 'Verify', 'no dates')")
+        Dim opened = Masters.Opened("MnuNACHRegEntry", "frmNachRegistrationEntry")
+        Try
+            Masters.Click(opened.Screen, "Browse", pick:="92703")
+            Assert.Equal("no dates", CStr(Masters.Member(opened.Screen, "ctxtRemark").Text))
+        Finally
+            Masters.Leave(opened)
+            Execute("delete from tblnachregentry where ncommonclientnumber = 92703")
+            LdClient(92703, Nothing)
+        End Try
+    End Sub
+
     ''' <summary>The user leaves the screen's field: its Validating handler runs, as focus leaving it runs it.</summary>
     Private Shared Sub Leaving(screen As Form, field As String)
         Dim handler = screen.GetType().GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Single(Function(m) m.Name.Equals(field & "_Validating", StringComparison.OrdinalIgnoreCase))
