@@ -360,7 +360,7 @@ Partial Public Class frmNachRegistrationEntry
     Private Sub chkUntilcancel_CheckStateChanged(sender As Object, e As EventArgs) Handles chkUntilcancel.CheckStateChanged
         Try
             ' The literal is parsed under the current culture, which must be day-first. Otherwise
-            ' it throws, and the empty Catch skips disabling the instalment field.
+            ' it throws, and the Catch reports it; the instalment field is then not disabled.
             If Me.chkUntilcancel.Checked = True Then
                 Me.ddpenddate.DateTime = Convert.ToDateTime("31/12/2099")
                 Me.ctxtNoOfinstallments.Enabled = False
@@ -368,14 +368,14 @@ Partial Public Class frmNachRegistrationEntry
                 If Not String.IsNullOrWhiteSpace(Me.ctxtNoOfinstallments.Text) Then
                     ' The end date is the start date plus N months. With 1 instalment, a start on
                     ' the 31st of January gives the last day of February. Non-numeric text throws
-                    ' here and is swallowed by the Catch.
+                    ' here and the Catch reports it.
                     Me.ddpenddate.DateTime = DateAdd(DateInterval.Month, Convert.ToDouble(Me.ctxtNoOfinstallments.Text), ddpstartdate.DateTime)
                 End If
                 Me.ctxtNoOfinstallments.Enabled = True
             End If
 
         Catch ex As Exception
-
+            CatchOperations(ex, Me)
         End Try
 
     End Sub
