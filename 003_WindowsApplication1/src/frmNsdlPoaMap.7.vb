@@ -286,9 +286,9 @@ Public Class frmNsdlPoaMap
             lcstr = lcstr & " to_char(nvl(tblNsdlclpoa.dDeactivationdate, ''),'dd/mm/yyyy hh24:mi:ss') as DDEACTIVATIONDATE, "
             lcstr = lcstr & " decode(nvl(tblNsdlclpoa.cHolderflag, ' '), ' ', ' ', 'M') as CMODFLG From tblNsdlclpoa tblNsdlclpoa, tblNsdlpoa tblNsdlpoa "
             lcstr = lcstr & " Where tblNsdlclpoa.nCommonclientnumber =  " & LnCommonclientNumber & " and tblNsdlclpoa.cPoatype =  tblNsdlpoa.cPoaidtype(+) "
-            ' This filter on the outer-joined tblNsdlpoa drops clients' rows that have no matching
-            ' POA master, so the (+) on that side has no effect.
-            lcstr = lcstr & " and tblNsdlclpoa.cPoaid =  tblNsdlpoa.cPoaid(+)  and tblNsdlpoa.cSignatoryid = '00000000' "
+            ' The signatory filter is part of the outer join, so a client's row with no matching
+            ' POA master is still listed, without a POA name.
+            lcstr = lcstr & " and tblNsdlclpoa.cPoaid =  tblNsdlpoa.cPoaid(+)  and tblNsdlpoa.cSignatoryid(+) = '00000000' "
             moViewGrid = LD_DataTable(lcstr, gcUserId, gcUserPass, gcDataString(0), lcerror)
             If moViewGrid.Rows.Count > 0 Then
                 grConAuthSign.DataSource = moViewGrid.DefaultView
