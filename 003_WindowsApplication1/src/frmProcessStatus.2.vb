@@ -34,15 +34,9 @@ Public Class frmProcessStatus
             ctxtErrorRec.Text = IIf(gnErrorRec = 0, "", gnErrorRec.ToString)
             gnPercError = (gnErrorRec) / gnTotalRec * 100
             ctxtPercError.Text = gnPercError
-            ' With one record the form closes once that record is over, as with any other count.
-            If gnTotalRec = 1 Then
-                If gnTotalRec <= gnRecOver Then
-                    Me.Close()
-                End If
-            Else
-                If gnTotalRec <= gnRecOver Then
-                    Me.Close()
-                End If
+            ' The form closes once every record is over, one record as any other count.
+            If gnTotalRec <= gnRecOver Then
+                Me.Close()
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
