@@ -21,8 +21,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public Sub OpenText(Filename As String, Optional Origin As Object = Nothing, Optional StartRow As Object = Nothing,
                             Optional DataType As Object = Nothing,
                             Optional TextQualifier As XlTextQualifier = XlTextQualifier.xlTextQualifierDoubleQuote,
-                            Optional ConsecutiveDelimiter As Object = Nothing, Optional Tab As Object = Nothing,
-                            Optional Semicolon As Object = Nothing, Optional Comma As Object = Nothing)
+                            Optional Comma As Object = Nothing)
             Add(Filename, TextQualifier = XlTextQualifier.xlTextQualifierDoubleQuote,
                            If(StartRow Is Nothing OrElse TypeOf StartRow Is System.Reflection.Missing, 1, CInt(StartRow)))
         End Sub
