@@ -11,58 +11,61 @@ Partial Public Class frmREKYCdetails
 
             Dim lcURL As String = ""
             Dim lcResult As String = ""
+            Dim lcEncodedMessage As String = Uri.EscapeDataString(lctextMessage)
 
             Select Case strSMSProvider
 
                 Case 2
 
-                    lcURL = strSMSURL & "sendmsg?api_id=" & strSMSAPIID & "&" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&" & strSMSMessageParam & "=" & lctextMessage.Replace("&", "+") & "&from=" & strSMSSenderID
+                    lcURL = strSMSURL & "sendmsg?api_id=" & strSMSAPIID & "&" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&" & strSMSMessageParam & "=" & lcEncodedMessage & "&from=" & strSMSSenderID
 
                 Case 3
 
-                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&" & strSMSMessageParam & "=" & lctextMessage.Replace("&", "+") & "&sendid=" & strSMSSenderID
+                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&" & strSMSMessageParam & "=" & lcEncodedMessage & "&sendid=" & strSMSSenderID
 
                 Case 4
 
-                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&" & strSMSMessageParam & "=" & lctextMessage.Replace(" ", "+") & "&sendid=" & strSMSSenderID
+                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&" & strSMSMessageParam & "=" & lcEncodedMessage & "&sendid=" & strSMSSenderID
 
                 Case 6
 
-                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&from=" & strSMSSenderID & "&" & strSMSMessageParam & "=" & lctextMessage.Replace("&", "+")
+                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&from=" & strSMSSenderID & "&" & strSMSMessageParam & "=" & lcEncodedMessage
 
                 Case 7
 
-                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&from=" & strSMSSenderID & "&" & strSMSMessageParam & "=" & lctextMessage.Replace("&", "+")
+                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&from=" & strSMSSenderID & "&" & strSMSMessageParam & "=" & lcEncodedMessage
 
                 Case 9
 
-                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&sender=" & strSMSSenderID & "&" & strSMSMessageParam & "=" & lctextMessage.Replace("&", "+")
+                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&sender=" & strSMSSenderID & "&" & strSMSMessageParam & "=" & lcEncodedMessage
 
                 Case 8
 
-                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&shorturl=YES&sender=" & strSMSSenderID & "&" & strSMSMessageParam & "=" & lctextMessage.Replace("&", "+")
+                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&shorturl=YES&sender=" & strSMSSenderID & "&" & strSMSMessageParam & "=" & lcEncodedMessage
 
                 Case 5, 10
 
-                    lcURL = strSMSURL & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&from=" & strSMSSenderID & "&" & strSMSMessageParam & "=" & lctextMessage.Replace("&", "+")
+                    lcURL = strSMSURL & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&from=" & strSMSSenderID & "&" & strSMSMessageParam & "=" & lcEncodedMessage
 
                 Case 11
 
-                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&" & strSMSMessageParam & "=" & lctextMessage.Replace("&", "+")
+                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&" & strSMSMessageParam & "=" & lcEncodedMessage
 
                 Case Else
 
-                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&" & strSMSMessageParam & "=" & lctextMessage.Replace("&", "+") & "&from=" & strSMSSenderID & "&concat=3"
+                    lcURL = strSMSURL & "?" & strSMSUserParam & "=" & strSMSUserName & "&" & strSMSPasswordParam & "=" & strSMSPassword & "&" & strSMSMobileParam & "=" & lcphonenumber & "&" & strSMSMessageParam & "=" & lcEncodedMessage & "&from=" & strSMSSenderID & "&concat=3"
 
             End Select
 
             Dim lcob As System.Net.HttpWebRequest = HttpWebRequest.Create(lcURL)
 
-            Dim lcresponse As System.Net.HttpWebResponse = lcob.GetResponse
+            Using lcresponse As System.Net.HttpWebResponse = lcob.GetResponse
 
-            Dim lc_Reader As New IO.StreamReader(lcresponse.GetResponseStream)
+                Using lc_Reader As New IO.StreamReader(lcresponse.GetResponseStream)
 
-            lcResult = lc_Reader.ReadToEnd()
+                    lcResult = lc_Reader.ReadToEnd()
+                End Using
+            End Using
             Dim lcSMSText As String = ""
             Dim lcEvent As Integer = 0
             Dim lcStatus As String = ""
@@ -229,8 +232,8 @@ Partial Public Class frmREKYCdetails
                         lcSMSText = "SMS Sent Successfully"
                         lcEvent = 400
                     Else
-                        lcSMSText = "Failed SMS - " & lcResult.Substring(0, 32)
-                        lcEvent = Convert.ToInt32(lcResult)
+                        lcSMSText = "Failed SMS - " & lcResult.Substring(0, Math.Min(32, lcResult.Length))
+                        If Not Integer.TryParse(lcResult, lcEvent) Then lcEvent = 1
                     End If
             End Select
 
@@ -252,10 +255,12 @@ Partial Public Class frmREKYCdetails
                 lcRowAffected = oDBEngine.ExecuteSqlDirect(lclogstring, Nothing)
 
             Catch ex As Exception
-                Logger.WriteLog(LogCategory.Debug, "Failed Exception")
+                Logger.WriteLog(LogCategory.Debug, "Failed Exception " & ex.ToString())
                 Return False
 
             End Try
+
+            Return lcSMSText
 
         Catch ex As Exception
             HandleException(ex, Me)
