@@ -20,7 +20,7 @@ Partial Public Class frmREKYCdetails
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Bytes of the last PDF loaded from "file_data"; cmdpdfsave writes exactly these bytes to
+    ''' Bytes of the PDF last shown by cmdnext; cmdpdfsave writes exactly these bytes to
     ''' disk.
     ''' </summary>
     Dim imageData As Byte()
@@ -151,9 +151,6 @@ Partial Public Class frmREKYCdetails
         Dim ms As IO.MemoryStream
         ' With one row or none, Next does nothing.
         If dtpdf.Rows.Count > 1 Then
-            If Not busy Then
-                pdfp = pdfp + 1
-            End If
             If pdfp < dtpdf.Rows.Count Then
                 busy = True
                 ms = New IO.MemoryStream
@@ -176,8 +173,8 @@ Partial Public Class frmREKYCdetails
                     Dim fileNa As String = String.Empty
                     ' The ticks suffix gives each click its own file name, so an earlier temp file
                     ' is never reused.
-                    fileNa = "temp/profilepic-" & ToFileNamePart(dtpdf.Rows(pdfp)("document_name").ToString.Trim()) & "-" & DateAndTime.Now.Ticks
-                    Dim fs As IO.FileStream = New IO.FileStream(System.Windows.Forms.Application.StartupPath & "/temp/pp-" & fileNa, FileMode.OpenOrCreate, FileAccess.Write)
+                    fileNa = "profilepic-" & ToFileNamePart(dtpdf.Rows(pdfp)("document_name").ToString.Trim()) & "-" & DateAndTime.Now.Ticks
+                    Using fs As IO.FileStream = New IO.FileStream(System.Windows.Forms.Application.StartupPath & "/temp/pp-" & fileNa, FileMode.OpenOrCreate, FileAccess.Write)
                     Dim VarMyData() As Byte
 
 
@@ -189,6 +186,7 @@ Partial Public Class frmREKYCdetails
                             fs.Close()
                         End If
                     End If
+                    End Using
                     Dim pv As String = ""
                     Dim pob As String = ""
 
@@ -199,6 +197,7 @@ Partial Public Class frmREKYCdetails
                     Dim tocomp As String = dtpdf.Rows(pdfp)("file_password").ToString.Trim() ''extract from database
                     Dim dec As String = ""
                     Dim comp As String = PswprotectedPDF(filetocomp, tocomp, dec)
+                    imageData = IO.File.ReadAllBytes(pv)
                     PdfViewer1.LoadDocument(System.Windows.Forms.Application.StartupPath & "/temp/pp-" & fileNa)
                     ctxtpdfdesc.Text = dtpdf.Rows(pdfp)("document_name").ToString.Trim()
                 End If
