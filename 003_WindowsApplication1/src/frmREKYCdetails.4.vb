@@ -34,80 +34,80 @@ Partial Public Class frmREKYCdetails
             starttab1 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
 
         If stabname = "Images" And starttab2 = False Then
             starttab2 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "eSign" And starttab3 = False Then
             starttab3 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "BO" And starttab4 = False Then
             starttab4 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "Personal" And starttab5 = False Then
             starttab5 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "Bank" And starttab6 = False Then
             starttab6 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "Family" And starttab7 = False Then
             starttab7 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "Demat" And starttab8 = False Then
             starttab8 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "Dormant" And starttab9 = False Then
             starttab9 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "IP" And starttab10 = False Then
             starttab10 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "Nomination" And starttab11 = False Then
             starttab11 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "TabPage12" And starttab12 = False Then
             starttab12 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
         If stabname = "TabPage13" And starttab13 = False Then
             starttab13 = True
             nfinalcount += 1
             sender.ImageHorzLocation = "Center"
-            sender.Image = False
+            sender.Image = Nothing
         End If
     End Sub
 
@@ -196,7 +196,7 @@ Partial Public Class frmREKYCdetails
         Logger.WriteLog(LogCategory.LOG_GENERAL, "To encrypt this pdf file " & InputFile)
         OutputFile = Path.Combine(Application.StartupPath(), "TempFiles", "pwd_" & Path.GetFileName(InputFile))
         Try
-            Dim reader As New PdfReader(Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory(), "TempFiles", InputFile), (New System.Text.ASCIIEncoding).GetBytes(password))
+            Using reader As New PdfReader(Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory(), "TempFiles", InputFile), (New System.Text.ASCIIEncoding).GetBytes(password))
             Using ms As MemoryStream = New MemoryStream()
                 Dim stamper As PdfStamper = New PdfStamper(reader, ms)
 
@@ -205,10 +205,12 @@ Partial Public Class frmREKYCdetails
                 reader.Close()
                 File.WriteAllBytes(OutputFile, ms.ToArray())
             End Using
+            End Using
             OutputFile = Path.GetFileName(OutputFile)
         Catch ex As Exception
             Logger.WriteLog(LogCategory.LOG_GENERAL, "Failed to convert output pdf encryption file " & OutputFile)
             Logger.WriteLog(LogCategory.LOG_GENERAL, ex.Message & " " & ex.StackTrace)
+            OutputFile = ""
         End Try
     End Function
 End Class
