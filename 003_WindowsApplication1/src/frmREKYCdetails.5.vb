@@ -68,13 +68,14 @@ Partial Public Class frmREKYCdetails
                                 Dim strdir As IO.DirectoryInfo = IO.Directory.CreateDirectory(Application.StartupPath & "\Temp")
                                 IO.Directory.Delete(Application.StartupPath & "\Temp")
                             End If
+                            IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\Temp")
 
                             Dim strfile As String = String.Empty
                             ' Now.Ticks keeps repeated descriptions from reusing a file. For
                             ' description "Passport" the full path becomes
                             ' StartupPath\Temp\Temp\Passport.<ticks>.
                             strfile = "\Temp\" & mdsclientdoc.Rows(i)("DOCUMENT_DESCRIPTION").ToString.Trim & "." & Now.Ticks
-                            Dim structure1 As New FileStream(Application.StartupPath & "\Temp" & strfile, FileMode.OpenOrCreate, FileAccess.Write)
+                            Using structure1 As New FileStream(Application.StartupPath & "\Temp" & strfile, FileMode.OpenOrCreate, FileAccess.Write)
 
                             If Not IsDBNull(mdsclientdoc.Rows(i)("DOC_CONTENT")) Then
                                 Dim ArrImage As Byte() = CType(mdsclientdoc.Rows(i)("DOC_CONTENT"), Byte())
@@ -86,6 +87,7 @@ Partial Public Class frmREKYCdetails
 
                                 End If
                             End If
+                            End Using
 
                             Dim strPdfPath As String = ""
                             Dim strPdfReadPath As String = ""
@@ -137,8 +139,8 @@ Partial Public Class frmREKYCdetails
 
                 Dim dtvideo As DataTable = mdt.Select("UTILITY_CHOICE_CODE=11").CopyToDataTable
 
-                If Not Directory.Exists(Application.StartupPath & "\temp") Then
-                    Directory.CreateDirectory(Application.StartupPath & "\temp")
+                If Not Directory.Exists(Application.StartupPath & "\temp\temp") Then
+                    Directory.CreateDirectory(Application.StartupPath & "\temp\temp")
                 End If
 
                 Dim strvideo As String = String.Empty
@@ -146,7 +148,7 @@ Partial Public Class frmREKYCdetails
                 ' separator or extension. For priority "H" the file is
                 ' StartupPath\temp\temp\H<ticks>.
                 strvideo = "\temp\" & mspriority.Trim() & Now.Ticks
-                Dim structure3 As New FileStream(Application.StartupPath & "\temp" & strvideo, FileMode.OpenOrCreate, FileAccess.Write)
+                Using structure3 As New FileStream(Application.StartupPath & "\temp" & strvideo, FileMode.OpenOrCreate, FileAccess.Write)
 
                 If Not IsDBNull(dtvideo.Rows(0)("DOC_CONTENT")) Then
 
@@ -164,6 +166,7 @@ Partial Public Class frmREKYCdetails
                     ' recording.
                     AxWindowsMediaPlayer1.URL = Nothing
                 End If
+                End Using
             End If
 
 
@@ -237,15 +240,15 @@ Partial Public Class frmREKYCdetails
             If filterrowvideo.Count > 0 Then
 
                 Dim dtvideo As DataTable = mdt.Select("UTILITY_CHOICE_CODE=11").CopyToDataTable
-                If Not Directory.Exists(Application.StartupPath & "\temp") Then
-                    Dim strdir As IO.DirectoryInfo = Directory.CreateDirectory(Application.StartupPath & "\temp")
+                If Not Directory.Exists(Application.StartupPath & "\temp\temp") Then
+                    Dim strdir As IO.DirectoryInfo = Directory.CreateDirectory(Application.StartupPath & "\temp\temp")
                 End If
 
                 Dim strvideo As String = String.Empty
                 ' The name is the priority plus ticks, which gives each playback its own file
                 ' under StartupPath\temp\temp.
                 strvideo = "\temp\" & mspriority.Trim() & Now.Ticks
-                Dim structure3 As New FileStream(Application.StartupPath & "\temp" & strvideo, FileMode.OpenOrCreate, FileAccess.Write)
+                Using structure3 As New FileStream(Application.StartupPath & "\temp" & strvideo, FileMode.OpenOrCreate, FileAccess.Write)
                 If Not IsDBNull(dtvideo.Rows(0)("DOC_CONTENT")) Then
 
                     Dim ArrImage As Byte() = CType(dtvideo.Rows(0)("DOC_CONTENT"), Byte())
@@ -259,6 +262,7 @@ Partial Public Class frmREKYCdetails
                 Else
                     AxWindowsMediaPlayer1.URL = Nothing
                 End If
+                End Using
             End If
         Catch ex As Exception
 
