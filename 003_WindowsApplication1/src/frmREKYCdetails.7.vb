@@ -336,6 +336,8 @@ Partial Public Class frmREKYCdetails
             WaitForm.Instance(Variables.CWaitFormKey, Nothing) = False
             GC.fcShowMessage(Variables.CAuditMessage, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
             PerformAuditTraildata = False
+        Else
+            PerformAuditTraildata = True
         End If
 
     End Function
