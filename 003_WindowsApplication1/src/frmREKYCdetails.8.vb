@@ -121,6 +121,7 @@ Partial Public Class frmREKYCdetails
             GlobalCommon.ShowMessage("Unable to generate the file.", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
             Return False
         End If
+        Return True
 
 
     End Function
