@@ -62,7 +62,6 @@ Partial Public Class FrmRalsaRioRegistration
                 If leldatuthoclientstatus.EditValue.ToString.Trim <> "" Then
                     strCondn = strCondn & GetclStatus("")
                 End If
-                strCondn += " ORDER BY UC.CLIENTCODE,RNDIGITS "
                 If gEnLoginInfo(16) = "" Then
                     strCondn += " AND EXISTS(SELECT 1  FROM UCC_CLIENTREQUEST UR  WHERE UR.CLIENTCODE = UC.CLIENTCODE  AND TASK = '" & gEnRequestTypeCodes.Branch & "' AND REQUESTSTATUS = '" & gEnClientRequestStatus.Pending & "')"
                 End If
@@ -322,7 +321,6 @@ Partial Public Class FrmRalsaRioRegistration
                 If leldatuthoclientstatus.EditValue.ToString.Trim <> "" Then
                     strCondn = strCondn & GetclStatus("")
                 End If
-                strCondn += " ORDER BY UC.CLIENTCODE,RNDIGITS "
                 strCondn += ""
                 strCondn += ""
                 strCondn += ""
@@ -387,6 +385,9 @@ Partial Public Class FrmRalsaRioRegistration
             End If
             If cboDtCriteriaType.Text.Trim = "" Or cboDtCriteriaType.Text.Trim = "By Last Modified Date" Or cboDtCriteriaType.Text.Trim = "By UCC Updated Date" Then
                 strCondn += "and uc.ISTRANSFER<>'Y'"
+            End If
+            If cboDtCriteriaType.Text.Trim = "By Last Modified Date" Or cboDtCriteriaType.Text.Trim = "By UCC Updated Date" Then
+                strCondn += " ORDER BY UC.CLIENTCODE,RNDIGITS "
             End If
         Else
             If CmbBulkUccOption.Text = "" Then
@@ -804,8 +805,8 @@ Partial Public Class FrmRalsaRioRegistration
                         strCondn = strCondn & GetclStatus("")
                     End If
                     strCondn += ""
-                    GetExchangeCondn("")
-                    GetFirmCondn("")
+                    strCondn = strCondn & GetExchangeCondn("")
+                    strCondn = strCondn & GetFirmCondn("")
                     strCondn += " AND UC.ISSHAREHOLDER <>1 "
                 Else
                     strCondn += ""
