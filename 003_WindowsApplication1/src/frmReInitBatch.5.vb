@@ -54,6 +54,7 @@ Partial Public Class frmReInitBatch
                 ' entry is written.
                 If xreturn.GetValue(0, 2) <> StatusText(True) Then
                     Dim result As DialogResult = XtraMessageBox.Show(CStr(xreturn.GetValue(2)), M_ERROR & Me.Text, MessageBoxButtons.OK)
+                    cmdRefresh.Enabled = True
                     Exit Sub
                 End If
                 XtraMessageBox.Show(CStr(xreturn.GetValue(2)), M_ERROR & Me.Text, MessageBoxButtons.OK)
@@ -99,6 +100,7 @@ Partial Public Class frmReInitBatch
                 grConAvailableForRein.DataSource = Nothing
                 grConNotAvailableForRein.DataSource = Nothing
             End If
+            cmdRefresh.Enabled = True
 
             ' This runs after Yes, No and Cancel alike. Only a failed service call or an exception
             ' skips it.
