@@ -27,14 +27,13 @@ Partial Public Class frmReInitBatch
                     gc_ItemFAccountText,
                     gc_ItemLAccountText,
                     gc_ItemPAccountText
-                    If Not chkImportFile.Checked Then
                         If chkImportFile.Checked Then
                             If ccboAccountType.Text = gc_ItemTAccountText Then
                                 XtraMessageBox.Show(gc_strRecordRequire, gc_strMsgTitle & Me.Text, MessageBoxButtons.OK)
                                 ccboAccountType.Focus()
                                 Return False
                             End If
-                            If _strFullFileName.Trim = "" Then
+                            If _strFullFileName Is Nothing OrElse _strFullFileName.Trim = "" Then
                                 XtraMessageBox.Show(gc_strImportFileRequire, gc_strMsgTitle & Me.Text, MessageBoxButtons.OK)
                                 cmdImport.Focus()
                                 Return False
@@ -47,7 +46,6 @@ Partial Public Class frmReInitBatch
                             End If
                         End If
                         '********Check for LookUpEdit Larget for Share Type *********
-                    End If
                 ' Select Case takes the first matching Case, so gc_ItemLAccountText is handled by
                 ' the account branch above.
                 Case gc_ItemBShareText,
