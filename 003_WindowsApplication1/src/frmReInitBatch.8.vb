@@ -516,7 +516,8 @@ Public Class frmReInitBatch
                        "  from tblstockspecific tblstockspecific, " +
                        "       tblclmast   " +
                        " where tblclmast.ncommonclientnumber = tblstockspecific.ncommonclientnumber " +
-                       "  and tblstockspecific.cbseuccupdateflag='Y'"
+                       "  and tblstockspecific.cbseuccupdateflag='Y'" +
+                       " and tblstockspecific.NBSEUCCBATCHNO = to_number('" & lcBatchNo & "')"
                 moAvailable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcerrstring)
                 grConAvailableForRein.DataSource = moAvailable.DefaultView()
                 grVwAvailableForRein.OptionsBehavior.Editable = False
@@ -527,7 +528,8 @@ Public Class frmReInitBatch
                        "  from tblstockspecific tblstockspecific, " +
                        "       tblclmast   " +
                        " where tblclmast.ncommonclientnumber = tblstockspecific.ncommonclientnumber " +
-                       " and tblstockspecific.cnseuccupdateflag='Y'"
+                       " and tblstockspecific.cnseuccupdateflag='Y'" +
+                       " and tblstockspecific.NNSEUCCBATCHNO = to_number('" & lcBatchNo & "')"
                 moAvailable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcerrstring)
                 grConAvailableForRein.DataSource = moAvailable.DefaultView()
                 grVwAvailableForRein.OptionsBehavior.Editable = False
@@ -538,7 +540,8 @@ Public Class frmReInitBatch
                        "  from tblstockspecific tblstockspecific, " +
                        "       tblclmast   " +
                        " where tblclmast.ncommonclientnumber = tblstockspecific.ncommonclientnumber " +
-                       " and tblstockspecific.cstampdutyupdateflag='Y'"
+                       " and tblstockspecific.cstampdutyupdateflag='Y'" +
+                       " and tblstockspecific.NSTAMPDUTYBATCHNO = to_number('" & lcBatchNo & "')"
                 moAvailable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcerrstring)
                 grConAvailableForRein.DataSource = moAvailable.DefaultView()
                 grVwAvailableForRein.OptionsBehavior.Editable = False
@@ -550,7 +553,8 @@ Public Class frmReInitBatch
                        "  from tblutispecific tblutispecific, " +
                        "       tblclmast   " +
                        " where tblclmast.ncommonclientnumber = tblutispecific.ncommonclientnumber " +
-                       " and tblutispecific.COMNESYSEXPORT='Y'"
+                       " and tblutispecific.COMNESYSEXPORT='Y'" +
+                       " and tblutispecific.NOMNESYSEXPBATCH = to_number('" & lcBatchNo & "')"
 
                 moAvailable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcerrstring)
                 grConAvailableForRein.DataSource = moAvailable.DefaultView()
@@ -884,7 +888,7 @@ Public Class frmReInitBatch
                         " where tblutispecific.NOMNESYSEXPBATCH != 0 " +
                         " Order by tblutispecific.NOMNESYSEXPBATCH "
                     Case "CKYC Modify Export"
-                        lcQuery = " select tblckycupdated.nbatchno as COL1, " + " tblckycupdated.nbatchno as COL2 from tblckycupdated " + " where tblckycupdated.nbatchno != 0 "
+                        lcQuery = " select distinct tblckycupdated.nbatchno as COL1, " + " tblckycupdated.nbatchno as COL2 from tblckycupdated " + " where tblckycupdated.nbatchno != 0 "
                         lcQuery = lcQuery & " and to_date(to_Char(tblckycupdated.duploadedon, 'dd/mm/yyyy'), 'dd/mm/yyyy') = to_date('" & lcExportDate & "','dd/mm/yyyy')  "
                         lcQuery = lcQuery & " Order by COL1 "
 
@@ -908,16 +912,15 @@ Public Class frmReInitBatch
             Return True
         End If
         If ccboAccountType.Text = "Central KYC Export" Or ccboAccountType.Text = "CDSL KRA Upload" Or ccboAccountType.Text = "NSDL KRA Upload" Or ccboAccountType.Text = "DOTEX KRA Upload" Or ccboAccountType.Text = "CKYC Modify Export" Then
-            ' With chkImportFile checked, this group of types passes validation without any
-            ' checks.
-            If chkImportFile.Checked = False Then
+            ' With chkImportFile checked, this group of types needs a selected import file;
+            ' otherwise it needs a type and a batch.
                 If chkImportFile.Checked = True Then
                     If ccboAccountType.Text = " " Then
                         DevExpress.XtraEditors.XtraMessageBox.Show("Select the Option", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                         ccboAccountType.Focus()
                         Return False
                     End If
-                    If lcFileName.Trim = "" Then
+                    If lcFileName Is Nothing OrElse lcFileName.Trim = "" Then
                         DevExpress.XtraEditors.XtraMessageBox.Show("Select the File", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                         cmdImport.Focus()
                         Return False
@@ -931,7 +934,6 @@ Public Class frmReInitBatch
                         Return False
                     End If
                 End If
-            End If
         Else
             ' These types have no DP selection, so only the type and batch are checked. CKYC
             ' Modify Export also appears in the first group, and that group is tested first.
