@@ -30,7 +30,7 @@ Public Class frmReconfirmData
             Select Case Me.mcoption
                 Case "1"
                     vTitle = "Nomor Handphone"
-                    ctxtValue.Properties.MaxLength = 10
+                    ctxtValue.Properties.MaxLength = 0
                     ctxtValue.Properties.Tag = "NUMERIC"
                 Case "2"
                     vTitle = "Alamat Email"
