@@ -375,9 +375,11 @@ Public Class frmRejReasonMaster : Implements IMenuDetails
                 mCucat = ""
 
             ElseIf lcAns = 7 Then
-                mCucat = "U"
                 moLdcommFunc.LD_EnableChange(Me, True)
-                ntxtReasonCode.Enabled = False
+                If mCucat <> "I" Then
+                    mCucat = "U"
+                    ntxtReasonCode.Enabled = False
+                End If
 
 
             ElseIf lcAns = 2 Then
@@ -762,11 +764,10 @@ Public Class frmRejReasonMaster : Implements IMenuDetails
             lcSqlStatement = lcSqlStatement + " tblReason.cReason as ""Reason Description"""
             lcSqlStatement = lcSqlStatement + " From tblReason tblReason Order by tblReason.cReason "
             moGridSet = LD_DataTable(lcSqlStatement, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
-            ' The grid is bound and sized only when rows came back; moGridSet is replaced either
-            ' way.
+            ' The grid is bound every time, and sized only when rows came back.
+            grRejResonMasterDetails.DataSource = moGridSet.DefaultView
             If moGridSet.Rows.Count > 0 Then
 
-                grRejResonMasterDetails.DataSource = moGridSet.DefaultView
                 With grvwRejReasonMaster
                     .OptionsView.ColumnAutoWidth = False
                     ' ColumnAutoWidth is turned off first, otherwise these fixed widths would be
@@ -814,6 +815,7 @@ Public Class frmRejReasonMaster : Implements IMenuDetails
 
     Private Sub grRejResonMasterDetails_ProcessGridKey(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles grRejResonMasterDetails.ProcessGridKey
         Try
+            If mCucat = "I" Or mCucat = "U" Then Exit Sub
             'TELLS THE FILL DISPLAY CONTROL AND GRIDBRANCH MASTER VIEW with GRID DETAIL CONTROL TO COME TO THE SELECTED RECORDS for RECORDS THROGH KEY DOWN AND KEY UP ON GRID
             Dim lnPos As Integer = grvwRejReasonMaster.GetFocusedDataSourceRowIndex
 
