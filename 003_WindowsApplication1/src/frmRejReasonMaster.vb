@@ -186,10 +186,9 @@ Public Class frmRejReasonMaster
                 ' Clearing the mode allows navigation, grid clicks and P/N keys again.
                 pcSaveMode = ""
             ElseIf pcMsgResult = vbNo Then
-                ' No returns to editing in Change mode with the code locked.
-                pcSaveMode = "Change"
+                ' No returns to editing in the current mode, with the code locked in Change mode.
                 LDcommonFunctions.LD_EnableChange(Me, True)
-                ntxtReasonCode.Enabled = False
+                ntxtReasonCode.Enabled = (pcSaveMode = "Add")
             ElseIf pcMsgResult = vbCancel Then
                 pcSaveMode = ""
                 LDcommonFunctions.LD_EnableChange(Me, False)
@@ -631,8 +630,8 @@ Public Class frmRejReasonMaster
             ' navigator is read against this table. BindFillingDisplay must therefore run after
             ' FillGrid.
             mdtbBranchMaster = generateDTBPROC(strQuery, LoginDetails.cnConnectionString, LoginDetails.cnProviderName, LoginDetails.cnTraceOn(0), pcFillBankDisplayRes, LoginDetails.SysUserId)
+            grRejResonMasterDetails.DataSource = mdtbBranchMaster.DefaultView
             If mdtbBranchMaster.Rows.Count > 0 Then
-                grRejResonMasterDetails.DataSource = mdtbBranchMaster.DefaultView
                 With grvwRejReasonMaster
                     .OptionsView.ColumnAutoWidth = False
                     ' With auto width off, 65 + 440 = 505 pixels is wider than the 485-pixel grid,
@@ -674,6 +673,9 @@ Public Class frmRejReasonMaster
     Private Sub gridRejreasonGridkey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grRejResonMasterDetails.ProcessGridKey
         Try
             Dim intIndex As Integer = grvwRejReasonMaster.GetFocusedDataSourceRowIndex()
+            If pcSaveMode = "Add" Or pcSaveMode = "Change" Then
+                Exit Sub
+            End If
             If e.KeyCode = Keys.Down Then
                 ' The IsLastRow and IsFirstRow checks keep intIndex ± 1 inside the table rows.
                 If grvwRejReasonMaster.IsLastRow = False Then
