@@ -67,7 +67,9 @@ Public Class frmRelogin
                 startInfo.Arguments = (ctxtUser.Text) & " " & (ctxtPassword.Text) & " " & CInt(gLoginType) & " " & gcFirm
                 Dim ProcParHold As New Process
                 ProcParHold.EnableRaisingEvents = True
-                Process.Start(startInfo)
+                ProcParHold.StartInfo = startInfo
+                ProcParHold.Start()
+                ProcParHold.Dispose()
                 ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Add, frmMenu.mnuRelogin)
                 Me.Close()
             End If
@@ -98,8 +100,9 @@ Public Class frmRelogin
                 If frmHelp.pcSearchRetString <> "" Then
                     Dim RetValue() As String
                     RetValue = Split(frmHelp.pcSearchRetString, "¥")
-                    sender.text = RetValue(0)
+                    ctxtUser.Text = RetValue(0)
                 End If
+                frmHelp.Dispose()
             ElseIf e.KeyCode = Keys.F1 Then
                 Select Case sender.name
                     Case "ctxtUser"
