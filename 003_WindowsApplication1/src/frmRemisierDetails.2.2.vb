@@ -132,7 +132,7 @@ Partial Public Class frmRemisierDetails
                 .Add("icholiday2¥I¥C¥" & leHoliday2.EditValue)
                 ' Only the first ten characters of the date text are sent, so any time part after
                 ' a ten-character date is dropped.
-                .Add("idstartdate¥I¥C¥" & dtStartdate.Text.Trim().ToString().Substring(0, 10))
+                .Add("idstartdate¥I¥C¥" & Strings.Left(dtStartdate.Text.Trim().ToString(), 10))
                 .Add("icremisierref1¥I¥C¥" & ctxtRemisierRef1.Text.Trim())
                 .Add("icremisierref2¥I¥C¥" & ctxtRemisierRef2.Text.Trim())
                 .Add("icbranchref3¥I¥C¥" & ctxtBranchRef3.Text.Trim())
