@@ -107,9 +107,9 @@ Partial Public Class frmRemisierDetails
                 ' value.
                 .Add("pcHoliday1" & "=" & leHoliday1.EditValue)
                 .Add("pcHoliday2" & "=" & leHoliday2.EditValue)
-                ' Only the first ten characters of the date text are sent, so text shorter than
-                ' ten characters throws here.
-                .Add("pdDOJ" & "=" & Me.dtStartdate.Text.Trim().ToString().Substring(0, 10))
+                ' Only the first ten characters of the date text are sent, and text shorter than
+                ' ten characters is sent whole.
+                .Add("pdDOJ" & "=" & Microsoft.VisualBasic.Strings.Left(Me.dtStartdate.Text.Trim().ToString(), 10))
                 .Add("pcRemisierRef1" & "=" & ctxtRemisierRef1.Text.Trim())
                 .Add("pcRemisierRef2" & "=" & ctxtRemisierRef2.Text.Trim())
                 .Add("pcBranchRef3" & "=" & ctxtBranchRef3.Text.Trim())
