@@ -55,15 +55,15 @@ Partial Public Class frmRemisierDetails
                 ctxtParentPhone1.Text = dsResult.Rows(0)("Parent_Phone1").ToString
                 ctxtParentPhone2.Text = dsResult.Rows(0)("Parent_Phone2").ToString
                 ctxtParentMobileNo.Text = dsResult.Rows(0)("Parent_Mobile").ToString
+                ctxtParentFaxNo.Text = dsResult.Rows(0)("Parent_Fax").ToString
                 ctxtParentEmailId.Text = dsResult.Rows(0)("Parent_Email").ToString
                 ' The holiday and state lookups are set through EditValue, so the stored value
                 ' must match the lookup's key, not its display text.
                 leHoliday1.EditValue = dsResult.Rows(0)("Holiday1").ToString
                 leHoliday2.EditValue = dsResult.Rows(0)("Holiday2").ToString
                 ' Keeps the first 10 characters of the stored date. A value shorter than 10
-                ' characters throws, which lands in the Catch. The fields after this line then
-                ' keep whatever they showed before.
-                dtStartdate.Text = dsResult.Rows(0)("Startdate").ToString.Substring(0, 10)
+                ' characters is kept whole.
+                dtStartdate.Text = Microsoft.VisualBasic.Left(dsResult.Rows(0)("Startdate").ToString, 10)
                 ctxtRemisierRef1.Text = dsResult.Rows(0)("Remisier_Reference1").ToString
                 ctxtRemisierRef2.Text = dsResult.Rows(0)("Remisier_Reference2").ToString
                 ctxtBranchRef3.Text = dsResult.Rows(0)("Branch_Reference3").ToString
@@ -172,10 +172,9 @@ Partial Public Class frmRemisierDetails
                     .Add("Parent_Email=" & ctxtParentEmailId.Text.Trim) ': 'Added Param = IN_PARENT_EMAIL             VARCHAR2		DO_INSERT  
                     .Add("Holiday1=" & leHoliday1.Text) ': 'Added Param = IN_HOLIDAY1                  VARCHAR2		DO_INSERT  
                     .Add("Holiday2=" & leHoliday2.Text) ': 'Added Param = IN_HOLIDAY2                  VARCHAR2		DO_INSERT  
-                    ' Sends the first 10 characters of the date box. This method has no Try block,
-                    ' so text shorter than 10 characters raises an exception to the caller of the
-                    ' Process event.
-                    .Add("Startdate=" & dtStartdate.Text.Trim.ToString.Substring(0, 10)) ': 'Added Param = IN_STARTDATE                 DATETIME 		DO_INSERT  
+                    ' Sends the first 10 characters of the date box. Text shorter than 10
+                    ' characters is sent whole.
+                    .Add("Startdate=" & Microsoft.VisualBasic.Left(dtStartdate.Text.Trim.ToString, 10)) ': 'Added Param = IN_STARTDATE                 DATETIME 		DO_INSERT  
 
                     .Add("Remisier_Reference1=" & ctxtRemisierRef1.Text.Trim) ': 'Added Param = IN_REMISIER_REFERENCE1      VARCHAR2		DO_INSERT  
                     .Add("Remisier_Reference2=" & ctxtRemisierRef2.Text.Trim) ': 'Added Param = IN_REMISIER_REFERENCE2      VARCHAR2		DO_INSERT  
@@ -244,7 +243,7 @@ Partial Public Class frmRemisierDetails
         Try
             ' Opens the common search dialog over the full remisier list and loads the picked
             ' record.
-            Dim frmSearch As New frmCommonSearch
+            Using frmSearch As New frmCommonSearch
             Dim pcSearchRet() As String
 
             Dim str As String = ""
@@ -287,6 +286,7 @@ Partial Public Class frmRemisierDetails
 
                 SearchFunction(strSelectedCode)
             End With
+            End Using
 
 
         Catch ex As Exception
