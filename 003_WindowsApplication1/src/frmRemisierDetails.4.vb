@@ -246,6 +246,7 @@ Partial Public Class frmRemisierDetails
 
             If Not lcommon.LD_EmailCheck(sender.EditValue, False) Then
                 XtraMessageBox.Show("Invalid EmailID", "Information")
+                e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
