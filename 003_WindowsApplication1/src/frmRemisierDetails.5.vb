@@ -32,11 +32,11 @@ Partial Public Class frmRemisierDetails
 
 
     Private Sub ctxtParentBranch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtParentBranch.KeyDown
-        Dim frmSearchEnt As New frmCommonSearch
+        Dim frmSearchEnt As frmCommonSearch = Nothing
 
         Try
             If e.KeyCode = Keys.F2 Then
-                Dim frmSearch = New frmCommonSearch
+                Using frmSearch As New frmCommonSearch
                 Dim strSQL As String = ""
                 strSQL = m_clsMasterother.getRemmisierDeails(gCompanyCode, 4, ctxtParentBranch.Text, gDBType)
                 Dim splt() As String
@@ -66,6 +66,7 @@ Partial Public Class frmRemisierDetails
                     ctxtParentPinCode.Text = spl(8).ToString.Trim
                     ctxtBranchRegion.Text = spl(9).ToString.Trim
                 End With
+                End Using
             End If
         Catch ex As Exception
             WriteToErrorLog(ex, Nothing)
