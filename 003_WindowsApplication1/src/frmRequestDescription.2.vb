@@ -30,14 +30,16 @@ Public Class frmRequestDescription
 
     Private Sub frmRequestDescription_frmAdd() Handles Me.frmAdd
         Try
-            ' Changing the focused row posts a checkbox edit still in progress to lodatatable
+            ' Posting the editor and the focused row sends a checkbox edit still in progress to lodatatable
             ' before the loop reads it.
+            grVwRequestDesc.PostEditor()
+            grVwRequestDesc.UpdateCurrentRow()
             grVwRequestDesc.FocusedRowHandle = 0
             requestStrY = ""
             requestStrN = ""
             ' Any Confirm value other than "Y", including empty, is added to the "N" list. For
             ' example, rows 5=Y, 7=N, 9=Y give "5,9," and "7,".
-            For j As Integer = 0 To grVwRequestDesc.RowCount - 1
+            For j As Integer = 0 To lodatatable.Rows.Count - 1
                 If lodatatable.Rows(j)("Confirm").ToString = "Y" Then
                     requestStrY = requestStrY + lodatatable.Rows(j)("RequestNo").ToString + ","
                 Else
@@ -61,6 +63,7 @@ Public Class frmRequestDescription
             Dim gcConnection As String = "User Id=" + generalmodule.gcUserId + ";Password=" + generalmodule.gcUserPass + _
                                             ";Data Source=" + generalmodule.gcDataString(0) + ";Pooling=FALSE;"
             orcCon = New OracleConnection(gcConnection)
+            Try
             orcCon.Open()
 
             Dim orcCmd As OracleCommand
@@ -77,7 +80,11 @@ Public Class frmRequestDescription
                 orcCmd.CommandText = lcsql
                 ' lnres is overwritten by the "N" update when it runs, so the message reflects the
                 ' last update only.
-                lnres = orcCmd.ExecuteNonQuery
+                Try
+                    lnres = orcCmd.ExecuteNonQuery
+                Finally
+                    orcCmd.Dispose()
+                End Try
             End If
             If requestStrN <> "" Then
                 lcsql = ""
@@ -87,13 +94,20 @@ Public Class frmRequestDescription
                 lcsql = lcsql + "where nrequestno in (" + AddInParameters(orcCmd, requestStrN) + ")"
 
                 orcCmd.CommandText = lcsql
-                lnres = orcCmd.ExecuteNonQuery
+                Try
+                    lnres = orcCmd.ExecuteNonQuery
+                Finally
+                    orcCmd.Dispose()
+                End Try
             End If
 
             If lnres > 0 Then
                 XtraMessageBox.Show("Record Updated Sucessfully", "ZENSATRO - " + Me.Text)
             End If
             fillGridData()
+            Finally
+                orcCon.Dispose()
+            End Try
         Catch ex As Exception
             CatchOperations(ex, Nothing)
         End Try
