@@ -52,19 +52,25 @@ Public Class frmRequestDescription
             Dim cnstring As String = "Data Source=" & oradb & ";User Id=" & username & ";Password=" & password(0) & ";"
             myCon = New Oracle.ManagedDataAccess.Client.OracleConnection(cnstring)
 
+            Try
             myCon.Open()
             intReturn = 0
             If srPCR_Desc <> "" Then
                 srquery = objMasterOther.getReqdescription(CompanyID, 1, srPCR_Desc, 0)
-                Dim cmd As Oracle.ManagedDataAccess.Client.OracleCommand = New Oracle.ManagedDataAccess.Client.OracleCommand(srquery, myCon)
+                Using cmd As Oracle.ManagedDataAccess.Client.OracleCommand = New Oracle.ManagedDataAccess.Client.OracleCommand(srquery, myCon)
                 intReturn = cmd.ExecuteNonQuery()
+                End Using
             End If
             If srDescription <> "" Then
                 srquery = objMasterOther.getReqdescription(CompanyID, 2, srDescription, 0)
-                Dim cmd As Oracle.ManagedDataAccess.Client.OracleCommand = New Oracle.ManagedDataAccess.Client.OracleCommand(srquery, myCon)
+                Using cmd As Oracle.ManagedDataAccess.Client.OracleCommand = New Oracle.ManagedDataAccess.Client.OracleCommand(srquery, myCon)
                 intReturn = cmd.ExecuteNonQuery()
+                End Using
             End If
             myCon.Close()
+            Finally
+                myCon.Dispose()
+            End Try
             If intReturn > 0 Then
                 Dim input As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Saved Sucessfully.", "CCM" & Me.Text)
             End If
