@@ -149,10 +149,10 @@ Public Class frmReset
                     mCucat = "U"
                     ' The append argument is False, so each save overwrites the previous file.
                     ' Encoding.Default writes in the system ANSI code page.
-                    lswriter = New StreamWriter(gcLocalOutPutFolder & "\" & lcLDfilename, False, System.Text.Encoding.Default)
-                    lswriter1 = New StreamWriter(gcLocalOutPutFolder & "\" & lcLDCDSLfilename, False, System.Text.Encoding.Default)
-                    lswriter2 = New StreamWriter(gcLocalOutPutFolder & "\" & lcLDNSDLfilename, False, System.Text.Encoding.Default)
                     Try
+                        lswriter = New StreamWriter(gcLocalOutPutFolder & "\" & lcLDfilename, False, System.Text.Encoding.Default)
+                        lswriter1 = New StreamWriter(gcLocalOutPutFolder & "\" & lcLDCDSLfilename, False, System.Text.Encoding.Default)
+                        lswriter2 = New StreamWriter(gcLocalOutPutFolder & "\" & lcLDNSDLfilename, False, System.Text.Encoding.Default)
                         moLDViewGrid.AcceptChanges()
                         moCDSLViewGrid.AcceptChanges()
                         moNSDLViewGrid.AcceptChanges()
@@ -222,6 +222,10 @@ Public Class frmReset
                         Exit Try
                     Catch ex As Exception
                         CatchOperations(ex, Me)
+                    Finally
+                        If lswriter IsNot Nothing Then lswriter.Close()
+                        If lswriter1 IsNot Nothing Then lswriter1.Close()
+                        If lswriter2 IsNot Nothing Then lswriter2.Close()
                     End Try
                 ElseIf lsMsgBox = 2 Then
                     ' Cancel clears every flag to "N" in all three tables and unticks the Select
@@ -291,9 +295,9 @@ Public Class frmReset
             lsSql = lsSql & " (tblcolumns.cControltype = 'COMBO' and tblcolumns.nColumnindex Not in (43))) and ccompcd in ('0000','" & Convert.ToString(gCompanyinfo(16)).Replace("'", "''") & "')"
             lsSql = lsSql & " Order by tblcolumns.cControlcaption "
             moLDViewGrid = LD_DataTable(lsSql, gcUserId, gcUserPass, gcDataString(0), lsTmpstock)
-            ' The grid is rebound and its columns set up only when rows came back.
+            ' The grid is always rebound; its columns are set up only when rows came back.
+            grConLDBackOffice.DataSource = moLDViewGrid.DefaultView
             If moLDViewGrid.Rows.Count > 0 Then
-                grConLDBackOffice.DataSource = moLDViewGrid.DefaultView
                 ' Item(0) and Item(1) rely on the designer order, caption then mandatory. The
                 ' widths set here replace the designer widths.
                 grVwLDBackOffice.Columns.Item(1).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
@@ -316,8 +320,8 @@ Public Class frmReset
             lsSql = lsSql & " (tblColumns.cControltype = 'MED' and tblColumns.nColumnindex <> 7)) and ccompcd in ('0000','" & Convert.ToString(gCompanyinfo(16)).Replace("'", "''") & "')"
             lsSql = lsSql & " Order by tblColumns.cControlcaption "
             moCDSLViewGrid = LD_DataTable(lsSql, gcUserId, gcUserPass, gcDataString(0), lsTmpstock)
+            grConLDCDSL.DataSource = moCDSLViewGrid.DefaultView
             If moCDSLViewGrid.Rows.Count > 0 Then
-                grConLDCDSL.DataSource = moCDSLViewGrid.DefaultView
                 grVwLDCDSL.Columns.Item(1).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
                 grVwLDCDSL.Columns.Item(0).OptionsColumn.AllowEdit = False
                 grVwLDCDSL.Columns.Item(1).OptionsColumn.AllowEdit = True
@@ -337,8 +341,8 @@ Public Class frmReset
             lsSql = lsSql & " (tblcolumns.cControltype = 'MED' and tblcolumns.nColumnindex <> 11)) and ccompcd in ('0000','" & Convert.ToString(gCompanyinfo(16)).Replace("'", "''") & "')"
             lsSql = lsSql & " order by tblcolumns.cControlcaption "
             moNSDLViewGrid = LD_DataTable(lsSql, gcUserId, gcUserPass, gcDataString(0), lsTmpstock)
+            grConLDNSDL.DataSource = moNSDLViewGrid.DefaultView
             If moNSDLViewGrid.Rows.Count > 0 Then
-                grConLDNSDL.DataSource = moNSDLViewGrid.DefaultView
                 grVwLDNSDL.Columns.Item(1).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
                 grVwLDNSDL.Columns.Item(0).OptionsColumn.AllowEdit = False
                 grVwLDNSDL.Columns.Item(1).OptionsColumn.AllowEdit = True
