@@ -166,10 +166,13 @@ Public Class frmReset
 
                 ' All three writers are opened in overwrite mode with the system default encoding
                 ' before any row is written. Each is closed right after its footer.
-                Dim fs As New StreamWriter(srv_path & ResourceReader.RM(61106) & pszFileName, False, System.Text.Encoding.Default)
-                Dim fs1 As New StreamWriter(srv_path & ResourceReader.RM(61106) & pszFileName1, False, System.Text.Encoding.Default)
-                Dim fs2 As New StreamWriter(srv_path & ResourceReader.RM(61106) & pszFileName2, False, System.Text.Encoding.Default)
+                Dim fs As StreamWriter = Nothing
+                Dim fs1 As StreamWriter = Nothing
+                Dim fs2 As StreamWriter = Nothing
                 Try
+                    fs = New StreamWriter(srv_path & ResourceReader.RM(61106) & pszFileName, False, System.Text.Encoding.Default)
+                    fs1 = New StreamWriter(srv_path & ResourceReader.RM(61106) & pszFileName1, False, System.Text.Encoding.Default)
+                    fs2 = New StreamWriter(srv_path & ResourceReader.RM(61106) & pszFileName2, False, System.Text.Encoding.Default)
                     ' The current table values are marked as the baseline before the rows are read
                     ' out for the files.
                     ldtblReset.AcceptChanges()
@@ -261,6 +264,12 @@ Public Class frmReset
 
                 Catch ex As Exception
                     ModError.LogException(ex, Me)
+                    XtraMessageBox.Show(ex.Message, ResourceReader.RM(1127371) & Me.Text, MessageBoxButtons.OK)
+                    Exit Sub
+                Finally
+                    If fs IsNot Nothing Then fs.Close()
+                    If fs1 IsNot Nothing Then fs1.Close()
+                    If fs2 IsNot Nothing Then fs2.Close()
                 End Try
             ElseIf ans = vbCancel Then
                 hleRefresh.Enabled = True
