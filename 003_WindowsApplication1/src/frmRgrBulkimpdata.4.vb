@@ -202,7 +202,7 @@ Partial Public Class frmRgrBulkimpdata
             End With
             outputLast = CStr(funExportToExcel("printReportLogData", alParaName, ConnectionString, DatabaseProvider, arrUserDetails(0), 1))
             ' Drops the first two characters of the layout text returned by funExportToExcel.
-            outputLast = outputLast.Substring(2, Len(outputLast.Trim) - 1)
+            outputLast = outputLast.Substring(2)
             strFilePath = FilePathSampleformat & "\" & outputExcelFile
 
             If (File.Exists(strFilePath)) Then
@@ -225,7 +225,7 @@ Partial Public Class frmRgrBulkimpdata
                 .FileName = outputExcelFile
                 .CheckFileExists = False
                 .CheckPathExists = True
-                .ShowDialog()
+                If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             End With
 
             If My.Forms.frmMain.Cmdlg.FileName = "" Then
