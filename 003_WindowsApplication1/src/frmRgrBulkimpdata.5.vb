@@ -79,8 +79,8 @@ Partial Public Class frmRgrBulkimpdata
 
             ChartBar.Visible = True
             ChartBar.Series(0).Points(0).Values(0) = cc3cdd609ea7e95f52dfdd8888dfa4471
-            ChartBar.Series(0).Points(1).Values(0) = cc3cdd609ea7e95f52dfdd8888dfa4471
-            ChartBar.Series(0).Points(2).Values(0) = 0
+            ChartBar.Series(0).Points(1).Values(0) = errcnt
+            ChartBar.Series(0).Points(2).Values(0) = cc3cdd609ea7e95f52dfdd8888dfa4471 - errcnt
             ChartBar.RefreshData()
 
         End If
@@ -173,9 +173,9 @@ Partial Public Class frmRgrBulkimpdata
                         ' Boolean result of toinsert is not read.
                         c0cfe5089718a65519bdbf73184f579ab = New System.Threading.Thread(AddressOf toinsert)
                         c0cfe5089718a65519bdbf73184f579ab.Start()
+                    Case Else
+                        lblLoading.Visible = False
                 End Select
-
-                lblLoading.Visible = False
 
             End If
 
@@ -252,7 +252,14 @@ Partial Public Class frmRgrBulkimpdata
         Catch ex As Exception
 
             ' Catching here keeps an exception on this thread from ending the process.
-            Call ShowErrorMessage(ex, Me)
+            If InvokeRequired Then
+                Invoke(New MethodInvoker(Sub()
+                                             ShowErrorMessage(ex, Me)
+                                             UpdateImportStatus()
+                                         End Sub))
+            Else
+                Call ShowErrorMessage(ex, Me)
+            End If
 
         End Try
 
