@@ -193,7 +193,7 @@ Partial Public Class frmRgrBulkimpdata
         Catch Exp As System.Exception
             ' If this handler fails while an import thread is still running, that thread is
             ' aborted before the error is logged.
-            If thread1.ThreadState <> System.Threading.ThreadState.Aborted Then
+            If thread1 IsNot Nothing AndAlso thread1.ThreadState <> System.Threading.ThreadState.Aborted Then
                 If Not (thread1.ThreadState = System.Threading.ThreadState.Stopped) Then
                     thread1.Abort()
                     thread1 = Nothing
