@@ -372,6 +372,10 @@ Public Class frmRgrBulkimpdata
                     End If
                 Catch ex As Exception
                     pcThreadErrmsg = ex.Message
+                    If Not TypeOf ex Is ThreadAbortException AndAlso Me.InvokeRequired Then
+                        pcThreadMsg = ex.Message
+                        Me.Invoke(New MethodInvoker(AddressOf setTreadgrid))
+                    End If
                 End Try
         End Select
     End Sub
@@ -405,7 +409,7 @@ Public Class frmRgrBulkimpdata
                 .FileName = lcfilename
                 .CheckFileExists = False
                 .CheckPathExists = True
-                .ShowDialog()
+                If .ShowDialog() <> DialogResult.OK Then Exit Sub
             End With
             If frmMenu.Cmdlg.FileName = "" Then
                 Exit Sub
@@ -600,9 +604,17 @@ Public Class frmRgrBulkimpdata
                 End If
             End If
         Catch loerr As Exception
-            CatchOperations(loerr, Me)
+            If Me.InvokeRequired Then
+                Me.Invoke(New Action(Of Exception)(AddressOf setcheckFileFormatError), loerr)
+            End If
         End Try
     End Function
+    Private Sub setcheckFileFormatError(ByVal loerr As Exception)
+        mThreadcheckFileFormat = Nothing
+        picedit.Visible = False
+        lblLoading.Visible = False
+        CatchOperations(loerr, Me)
+    End Sub
     Private Sub setcheckFileFormat()
         Dim lcval1 As Double = 0
         Dim lcval2 As Double = 0
@@ -615,6 +627,7 @@ Public Class frmRgrBulkimpdata
             lblLoading.Visible = False
             If UCase(Mid(mcThreadMsg, 1, 2)) <> "99" Then
                 XtraMessageBox.Show(Me, Mid(Trim(mcThreadMsg), 3), "ZENSATRO - " & Me.Text)
+                mnTrec = 0
             End If
             If UCase(Mid(mcThreadMsg, 1, 2)) = "99" Then
                 ' On "99" the message carries two numbers after position 4, each ended by "$". Val
