@@ -48,11 +48,10 @@ Public Class frmRiskReasonMaster
         End If
     End Sub
     ''' <summary>
-    ''' Escape asks to clear the form in any mode. mCucat is set to R before the prompt.
+    ''' Escape asks to clear the form. In insert and update mode KeyDown raises the prompt instead.
     ''' </summary>
     Private Sub frmRiskReasonMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = Chr(Keys.Escape) Then
-            mCucat = "R"
+        If e.KeyChar = Chr(Keys.Escape) And Not (mCucat = "I" Or mCucat = "U") Then
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -102,6 +101,7 @@ Public Class frmRiskReasonMaster
             Next
             WaitForm.Instance("Loading...", Nothing) = False
         Catch Excep As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             If Regex.IsMatch(Excep.StackTrace, ":line") Then
                 If Val(Regex.Match(Excep.StackTrace, ":line").Index) > 0 Then
                     liLinTraVal = Excep.StackTrace.Substring(Regex.Match(Excep.StackTrace, ":line").Index + 6)
@@ -282,10 +282,10 @@ Public Class frmRiskReasonMaster
             larrInputArray.Add("icriskreasoncode¥I¥C¥" & ctxtRiskCode.Text.Trim())
             larrInputArray.Add("icriskreasondesc¥I¥C¥" & ctxtRiskDesc.Text.Trim())
 
-            WaitForm.Instance("Loading...", Nothing) = False
             ' The result uses the same "99" success prefix and holds "~"-separated parts. On
             ' failure the first part, without its two-character prefix, is the message.
             lcErrStr = LD_ExecProcedure("zensatro.sp_RiskReasonMaster", larrInputArray, gcUserId, gcUserPass, gcDataString(0), 1)
+            WaitForm.Instance("Loading...", Nothing) = False
             larroutArray = Split(lcErrStr, "~")
             If lcErrStr.Substring(0, 2) <> "99" Then
                 XtraMessageBox.Show(larroutArray(0).Substring(2), "ZENSATRO - " + Me.Text, System.Windows.Forms.MessageBoxButtons.OK)
@@ -369,6 +369,7 @@ Public Class frmRiskReasonMaster
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0)(0).ToString())
+                FillGrid()
             End If
         End If
     End Sub
@@ -392,8 +393,8 @@ Public Class frmRiskReasonMaster
                 larrInputArray.Add("icriskreasoncode¥I¥C¥" & ctxtRiskCode.Text.Trim())
                 larrInputArray.Add("icriskreasondesc¥I¥C¥" & ctxtRiskDesc.Text.Trim())
 
-                WaitForm.Instance("Loading...", Nothing) = False
                 lcErrStr = LD_ExecProcedure("zensatro.sp_RiskReasonMaster", larrInputArray, gcUserId, gcUserPass, gcDataString(0), 1)
+                WaitForm.Instance("Loading...", Nothing) = False
                 larroutArray = Split(lcErrStr, "~")
                 If lcErrStr.Substring(0, 2) <> "99" Then
                     XtraMessageBox.Show(larroutArray(0).Substring(2), "ZENSATRO - " + Me.Text, System.Windows.Forms.MessageBoxButtons.OK)
@@ -409,12 +410,12 @@ Public Class frmRiskReasonMaster
 
                 moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
                 moLdcommFunc.LD_EnableChange(Me, False)
+                mCucat = "X"
                 DNFillDisplay.Enabled = True
             ' No keeps the form in edit mode. The code field is re-enabled only for a new entry.
             Case vbNo
                 moLdcommFunc.LD_EnableChange(Me, True)
                 ctxtRiskCode.Enabled = IIf(mCucat = "I", True, False)
-                mCucat = "X"
             ' Cancel discards the edits, reloads the list and shows the grid's focused row, or the
             ' first row if no data row has focus.
             Case vbCancel
@@ -537,7 +538,7 @@ Public Class frmRiskReasonMaster
 
     Private Sub grConRiskMaster_Click(sender As Object, e As EventArgs) Handles grConRiskMaster.Click
         Dim lcKeyValue As Integer = grVwRiskMaster.GetFocusedDataSourceRowIndex()
-        If lcKeyValue > 0 Then
+        If lcKeyValue >= 0 Then
             DNFillDisplay.Position = grVwRiskMaster.GetFocusedDataSourceRowIndex()
             DisplayRecords(moDataTable.Rows(lcKeyValue)(0).ToString)
         End If
@@ -562,6 +563,7 @@ Public Class frmRiskReasonMaster
         Try
             If mCucat = "I" Or mCucat = "U" Then
                 If e.KeyCode = Keys.Escape Then
+                    e.SuppressKeyPress = True
                     RaiseEvent frmRefresh()
                 End If
             Else
