@@ -40,7 +40,7 @@ Public Class frmRiskReasonMaster
 
     ''' <summary>
     ''' The state is set to normal before the cancel prompt, whatever the answer. In add or edit,
-    ''' KeyDown also raises the cancel event for Escape.
+    ''' KeyDown handles Escape and suppresses this event.
     ''' </summary>
     Private Sub frmSoaMaster_KeyPress(ByVal sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(Keys.Escape) Then
@@ -92,13 +92,14 @@ Public Class frmRiskReasonMaster
 
             WaitForm.Instance.visible = False
         Catch ex As Exception
+            WaitForm.Instance.visible = False
 
             ' iLineNumber stays 0 when the pattern is not found or matches at index 0. Otherwise
-            ' the text 6 characters past the match start is converted to Integer.
+            ' the leading number in the text 6 characters past the match start is used.
             Dim iLineNumber As Integer
             If Regex.IsMatch(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    iLineNumber = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    iLineNumber = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             Dim analysisSource As DialogResult = XtraMessageBox.Show(Me, "Following Error Occured.." & ex.Message & Chr(13) & "Function Name : " & System.Reflection.MethodBase.GetCurrentMethod().Name & Chr(13) & "Line Number :" & CStr(iLineNumber), ccModule)
@@ -150,7 +151,7 @@ Public Class frmRiskReasonMaster
             Dim iLineNumber As Integer
             If Regex.IsMatch(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    iLineNumber = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    iLineNumber = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             Dim analysisSource As DialogResult = XtraMessageBox.Show(Me, "Following Error Occured.." & ex.Message & Chr(13) & "Function Name : " & System.Reflection.MethodBase.GetCurrentMethod().Name & Chr(13) & "Line Number :" & CStr(iLineNumber), ccModule)
@@ -187,7 +188,7 @@ Public Class frmRiskReasonMaster
             Dim iLineNumber As Integer
             If Regex.IsMatch(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    iLineNumber = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    iLineNumber = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             Dim analysisSource As DialogResult = XtraMessageBox.Show(Me, "Following Error Occured.." & ex.Message & Chr(13) & "Function Name : " & System.Reflection.MethodBase.GetCurrentMethod().Name & Chr(13) & "Line Number :" & CStr(iLineNumber), ccModule)
@@ -219,7 +220,7 @@ Public Class frmRiskReasonMaster
             Dim iLineNumber As Integer
             If Regex.IsMatch(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    iLineNumber = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    iLineNumber = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, cpLinePattern, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Following Error Occured.." & ex.Message & Chr(13) & "Function Name : " & System.Reflection.MethodBase.GetCurrentMethod().Name & Chr(13) & "Line Number :" & CStr(iLineNumber), ccModule)
@@ -242,6 +243,7 @@ Public Class frmRiskReasonMaster
             DNFillDisplay.Position = objBrowse.pnNetPosition
             grVwRiskMaster.FocusedRowHandle = objBrowse.pnNetPosition
         End If
+        objBrowse.Dispose()
     End Sub
 
     Private Event evToolDel()
@@ -401,10 +403,8 @@ Public Class frmRiskReasonMaster
             End If
         ElseIf intClickedButton = vbNo Then
             LDcommonFunctions.LD_EnableChange(Me, True)
-            ' This reads pForm_State before the next line overwrites it, so the code field becomes
-            ' editable again only while a new record is being added.
+            ' The code field becomes editable again only while a new record is being added.
             ctxtRiskCode.Enabled = IIf(pForm_State = STS_NEW, True, False)
-            pForm_State = FORM_STATE_VIEW
         ElseIf intClickedButton = vbCancel Then
             pForm_State = FORM_STATE_VIEW
             LDcommonFunctions.LD_ClearControls(Me)
@@ -444,7 +444,7 @@ Public Class frmRiskReasonMaster
         Try
             ' Search runs only when a code is present in the field.
             If ctxtRiskCode.Text.Trim <> "" Then
-                Dim objSearch As New frmCommonSearch
+                Using objSearch As New frmCommonSearch
                 pForm_State = FORM_STATE_SEARCH
                 Dim sResult() As String
                 Dim pcSearchQuery As String = objRiskMaster.getRiskRejMaster(SchemaName, 3, "", Nothing)
@@ -464,6 +464,7 @@ Public Class frmRiskReasonMaster
                     DNFillDisplay.Position = objSearch.pnNetPosition
                     grVwRiskMaster.FocusedRowHandle = objSearch.pnNetPosition
                 End With
+                End Using
             Else
                 XtraMessageBox.Show("", cpModule & Me.Text, MessageBoxButtons.OK)
             End If
@@ -517,6 +518,7 @@ Public Class frmRiskReasonMaster
         Try
             If pForm_State = STS_NEW Or pForm_State = STS_EDT Then
                 If e.KeyCode = Keys.Escape Then
+                    e.SuppressKeyPress = True
                     RaiseEvent evToolCancel()
                 End If
             Else
@@ -554,6 +556,7 @@ Public Class frmRiskReasonMaster
     End Sub
 
     Private Sub Grid2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grConRiskMaster.Click
+        If pForm_State = STS_NEW Or pForm_State = STS_EDT Then Exit Sub
         Dim iRow As Integer
         iRow = grVwRiskMaster.GetFocusedDataSourceRowIndex()
         If iRow >= 0 Then
@@ -566,6 +569,7 @@ Public Class frmRiskReasonMaster
     ''' This also runs when browse or search sets FocusedRowHandle.
     ''' </summary>
     Private Sub grVwRiskMaster_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwRiskMaster.FocusedRowChanged
+        If pForm_State = STS_NEW Or pForm_State = STS_EDT Then Exit Sub
         Dim iRow As Integer
         iRow = grVwRiskMaster.GetFocusedDataSourceRowIndex()
         If iRow >= 0 Then
