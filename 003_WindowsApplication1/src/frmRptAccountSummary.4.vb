@@ -25,18 +25,18 @@ Partial Public Class frmRptAccountSummary
                 regions = cboRegion.EditValue.ToString.Split(",")
                 Dim li As Integer = regions.Count
                 count = cboRegion.Properties.Items.Count
-                SQLStr = "SELECT account_curr.branch_num || ' || ' || NVL(Oracle_Branch.Name,Oracle_BranchTemp.NAME)
+                SQLStr = "SELECT account_curr.branch_num AS ""No"", account_curr.branch_num || ' || ' || NVL(Oracle_Branch.Name,Oracle_BranchTemp.NAME) AS ""Name""
                                 FROM account_curr 
 LEFT OUTER JOIN ORACLE_BRANCH@UWISREAD  ON ORACLE_BRANCH.NUMBER_=ACCOUNT_CURR.BRANCH_NUM
                                 LEFT OUTER JOIN ORACLE_BRANCH@UWISREAD  Oracle_BranchTemp ON Oracle_BranchTemp.NUMBER_=ACCOUNT_CURR.TEMP_BRANCHNUM
                                 Where (account_curr.Branch_Num IS NULL or account_curr.Branch_Num!='dataonly')
                                  And account_curr.firm_num='05'"
                 If cboRegion.EditValue.ToString <> "" And li <> count Then
-                    SQLStr = SQLStr & " AND "
+                    SQLStr = SQLStr & " AND ("
                     For i As Integer = 0 To UBound(regions)
                         SQLStr = SQLStr & "substr(account_curr.branch_num,1,2)='" & regions(i).ToString.Replace("'", "''") & "' OR "
                     Next
-                    SQLStr = SQLStr.Substring(0, Len(SQLStr) - 1)
+                    SQLStr = SQLStr.Substring(0, Len(SQLStr) - 4)
 
                     SQLStr += ")"
                 End If
@@ -44,27 +44,27 @@ LEFT OUTER JOIN ORACLE_BRANCH@UWISREAD  ON ORACLE_BRANCH.NUMBER_=ACCOUNT_CURR.BR
                 SQLStr = SQLStr & " and ( account_curr.Branch_Num <= '40' or account_curr.Branch_Num >= '50')"
 
                 If cboRegion.EditValue.ToString <> "" And li <> count Then
-                    SQLStr = SQLStr & " AND "
+                    SQLStr = SQLStr & " AND ("
                     For i As Integer = 0 To UBound(regions)
                         SQLStr = SQLStr & "substr(account_curr.branch_num,1,2)='" & regions(i).ToString.Replace("'", "''") & "' OR "
                     Next
-                    SQLStr = SQLStr.Substring(0, Len(SQLStr) - 1)
+                    SQLStr = SQLStr.Substring(0, Len(SQLStr) - 4)
 
                     SQLStr += ")"
                 End If
-
-                SQLStr = SQLStr & " Group By account_curr.Branch_Num || ' || ' || NVL(Oracle_Branch.Name,Oracle_BranchTemp.NAME)
-                               order by account_curr.branch_num || ' || ' || NVL(Oracle_Branch.Name,Oracle_BranchTemp.NAME)"
 
                 If cboRegion.EditValue.ToString <> "" And li <> count Then
-                    SQLStr = SQLStr & " AND "
+                    SQLStr = SQLStr & " AND ("
                     For i As Integer = 0 To UBound(regions)
                         SQLStr = SQLStr & "substr(account_curr.branch_num,1,2)='" & regions(i).ToString.Replace("'", "''") & "' OR "
                     Next
-                    SQLStr = SQLStr.Substring(0, Len(SQLStr) - 1)
+                    SQLStr = SQLStr.Substring(0, Len(SQLStr) - 4)
 
                     SQLStr += ")"
                 End If
+
+                SQLStr = SQLStr & " Group By account_curr.Branch_Num, account_curr.Branch_Num || ' || ' || NVL(Oracle_Branch.Name,Oracle_BranchTemp.NAME)
+                               order by account_curr.branch_num || ' || ' || NVL(Oracle_Branch.Name,Oracle_BranchTemp.NAME)"
 
                 If EncryptSQLInfoFlag = "Y" Then
                     Rnd_str = CStr(Rnd())
@@ -148,6 +148,7 @@ LEFT OUTER JOIN ORACLE_BRANCH@UWISREAD  ON ORACLE_BRANCH.NUMBER_=ACCOUNT_CURR.BR
             Call HideGroupByBox(grvAccountSummary)
 
         Catch ex As Exception
+            WaitForm.Instance.IsToClose = True
             Call MsgEventCatch(ex, Me)
             Return
         End Try
