@@ -50,7 +50,7 @@ Partial Public Class frmRptAccountSummary
             strSQL += ")"
         End If
         If cboRegionEditValue <> "" And cboRegioncheckeditem <> cboRegiontotalitem Then
-            strSQL += "Where Regionid in ("
+            strSQL += If(cboZoneEditValue <> "" And cboZonecheckeditem <> cboZonetotalitem, " And ", "Where ") & "Regionid in ("
             For Each loid In strRegionSelectedItems
                 strSQL += "'" & Replace(loid, "'", "''") & "',"
             Next
@@ -86,7 +86,7 @@ Partial Public Class frmRptAccountSummary
         strSQL += ")As Trace ) "
         strSQL += "Union "
         strSQL += "Select FinancierNumber As Financier, FinancierName As FinancierName, Source As Source, Target As Target, Type As Type, DPD As DPD, Sum(Collectable) As Collectable , Sum(Forcast) As Forcast, Sum(Total) as Total, Sum(Collected)+ Sum(schmcollectedprc)-Sum(adjusted) As Collected "
-        strSQL += "From ("""
+        strSQL += "From ("
         strSQL += "Select FinancierNumber ,FinancierName,Source,Target,Type , DPD, Case when DPD = 0 Then Collectable Else 0 End Collectable, Case when DPD = 0 Then Forcast Else 0 End Forcast, "
         strSQL += "Case when DPD = 0 Then Total Else 0 End Total, Collected * -1 As Collected, schmcollectedprc * -1 as schmcollectedPrc, 0 As adjusted from tbrptAccountSchdSummary "
         strSQL += "Where fromDate > And Todate < Union "
@@ -121,7 +121,7 @@ Partial Public Class frmRptAccountSummary
         End If
 
         If cbouserEditValue <> "" And cbousercheckeditem <> cbousertotalitem Then
-            strSQL += "Where users in ("
+            strSQL += " And users in ("
             For Each loid In strUserSelectedItems
                 strSQL += "'" & Replace(loid, "'", "''") & "',"
             Next
@@ -129,9 +129,9 @@ Partial Public Class frmRptAccountSummary
             strSQL += ")"
         End If
 
-        strSQL += ") Group By FirmNUmber,Firm,'REm',Target,Type,DPD"
+        strSQL += ") Group By FirmNUmber,Firm,Target,Type,DPD "
         strSQL += "Union "
-        strSQL += "Select FinancierNumber As Financier, FinancierName As FinancierName, Source As Source, Target As Target, Type As Type, DPD As DPD, Sum(Collectable) As Collectable , Sum(Forcast) As Forcast, Sum(Total) as Total, Sum(Collected)+ Sum(schmcollectedprc)-Sum(adjusted) As Collected "
+        strSQL += "Select FinancierNumber As Financier, FinancierName As FinancierName, Source As Source, Target As Target, Type As Type, DPD As DPD, Sum(Collectable) As Collectable , Sum(Forcast) As Forcast, Sum(Total) as Total, Sum(Collected)+ Sum(schmcollectedprc)-Sum(adjusted) As Collected From ("
         strSQL += "select FirmNumber, Firm, 'FLLD', Tagetamt, Type , DPD,0,0,0,1, Actualamount As Adjusted  from tbladjAccount where  Supervisorapprovalstatus = 'Adjusted' and fromdate > And Todate < and branch IN (Select branch From Tblbranch where zone in(Select zone from tblzone "
         strSQL += ""
         strSQL += ""
@@ -151,7 +151,7 @@ Partial Public Class frmRptAccountSummary
             strSQL += ")"
         End If
         If cboRegionEditValue <> "" And cboRegioncheckeditem <> cboRegiontotalitem Then
-            strSQL += "Where Regionid in ("
+            strSQL += If(cboZoneEditValue <> "" And cboZonecheckeditem <> cboZonetotalitem, " And ", "Where ") & "Regionid in ("
             For Each loid In strRegionSelectedItems
                 strSQL += "'" & Replace(loid, "'", "''") & "',"
             Next
@@ -210,7 +210,7 @@ Partial Public Class frmRptAccountSummary
         End If
         strRegionSelectedItems = cboRegion.EditValue.ToString().Split(New Char() {","c})
         If cboRegion.EditValue <> "" And cboRegion.Properties.Items.GetCheckedValues().Count <> cboRegion.Properties.Items.Count Then
-            strSQL += " Where Financier in (Select firmnumB from tblfirmdetails where Regionid in ("
+            strSQL += If(cboZone.EditValue <> "" And cboZone.Properties.Items.GetCheckedValues().Count <> cboZone.Properties.Items.Count, " And ", " Where ") & "Financier in (Select firmnumB from tblfirmdetails where Regionid in ("
             For Each loid In strRegionSelectedItems
                 strSQL += "'" & Replace(loid, "'", "''") & "',"
             Next
@@ -267,7 +267,7 @@ Partial Public Class frmRptAccountSummary
         End If
         strRegionSelectedItems = cboRegion.EditValue.ToString().Split(New Char() {","c})
         If cboRegion.EditValue <> "" And cboRegion.Properties.Items.GetCheckedValues().Count <> cboRegion.Properties.Items.Count Then
-            strSQL += " Where Regionid in ("
+            strSQL += If(cboZone.EditValue <> "" And cboZone.Properties.Items.GetCheckedValues().Count <> cboZone.Properties.Items.Count, " And ", " Where ") & "Regionid in ("
             For Each loid In strRegionSelectedItems
                 strSQL += "'" & Replace(loid, "'", "''") & "',"
             Next
@@ -315,7 +315,7 @@ Partial Public Class frmRptAccountSummary
         End If
         strRegionSelectedItems = cboRegion.EditValue.ToString().Split(New Char() {","c})
         If cboRegion.EditValue <> "" And cboRegion.Properties.Items.GetCheckedValues().Count <> cboRegion.Properties.Items.Count Then
-            strSQL += "Where Regionid in ("
+            strSQL += If(cboZone.EditValue <> "" And cboZone.Properties.Items.GetCheckedValues().Count <> cboZone.Properties.Items.Count, " And ", "Where ") & "Regionid in ("
             For Each loid In strRegionSelectedItems
                 strSQL += "'" & Replace(loid, "'", "''") & "',"
             Next
