@@ -86,7 +86,7 @@ Partial Public Class frmRptAccountSummary
         End Try
     End Sub
     Private Function GetPath(ByVal Fname As String) As String
-        Dim FileDiag As New SaveFileDialog
+        Using FileDiag As New SaveFileDialog
         FileDiag.Filter = "Excel file|*.xlsx"
         FileDiag.FileName = Fname
         If FileDiag.ShowDialog = DialogResult.OK Then
@@ -94,6 +94,7 @@ Partial Public Class frmRptAccountSummary
         End If
         ' Returns an empty string, not Nothing, when the dialog is cancelled or closed.
         Return ""
+        End Using
     End Function
     ''' <summary>
     ''' Returns a fresh random fraction as text, which is appended to a query before it is
@@ -207,6 +208,7 @@ Partial Public Class frmRptAccountSummary
                 LoadAccountSummary()
             End If
         Catch ex As Exception
+            PublicVariables.LogException(ex, Me)
         End Try
     End Sub
 End Class
