@@ -85,7 +85,7 @@ Public Class frmRptAccountSummary
             Dim Errormessage As String = String.Empty
             If cboFirmNumber.EditValue.ToString <> "" Then
                 stSqlQuery = "select distinct czocode ""ZoneCode"", cast(czocode as varchar2(30)) || ' - ' || czoname ""ZoneDesc"" from tblzonalmaster@cmldlink"
-                Dim stfirmnumber As String() = cboFirmNumber.EditValue.ToString().Split(",")
+                Dim stfirmnumber As String() = Array.ConvertAll(Of String, String)(cboFirmNumber.EditValue.ToString().Split(","), Function(s) s.Trim())
                 stSqlQuery += " where CFirmNumber in("
                 For i As Integer = 0 To UBound(stfirmnumber)
                     stSqlQuery += "'" & stfirmnumber(i).ToString().Replace("'", "''") & "',"
@@ -170,7 +170,7 @@ Public Class frmRptAccountSummary
                 Dim icount As Integer = 0
                 stSqlQuery = "Select Distinct cast(CROCODE as varchar2(30)) || ' - ' || CRONAME ""RegionDesc"", CROCODE ""RegionCode"" From tblregionmaster@cmldlink"
                 Dim stRegion As String = cboZone.EditValue.ToString()
-                stZone = stRegion.Split(",")
+                stZone = Array.ConvertAll(Of String, String)(stRegion.Split(","), Function(s) s.Trim())
                 iSelected = stZone.Count
                 icount = cboZone.Properties.Items.Count
                 If cboZone.EditValue.ToString() <> "" And iSelected <> icount Then
@@ -227,7 +227,7 @@ Public Class frmRptAccountSummary
                 Dim iSelected As Integer
                 Dim icount As Integer = 0
                 Dim stRegionCode As String = cboRegion.EditValue.ToString()
-                stRegion = stRegionCode.Split(",")
+                stRegion = Array.ConvertAll(Of String, String)(stRegionCode.Split(","), Function(s) s.Trim())
                 iSelected = stRegion.Count
                 icount = cboRegion.Properties.Items.Count
                 stSqlQuery = "Select Distinct cast(BRANCHCODE as varchar2(30)) || ' - ' || BRANCHNAME ""BranchnDesc"", BRANCHCODE ""BranchCode"" From branch@cmldlink"
