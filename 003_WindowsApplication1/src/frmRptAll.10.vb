@@ -152,7 +152,7 @@ Partial Public Class frmRptAll
                 xmyBindList.Add(StringTable.GetString(1132509) + moShortCutMenu.LayoutName)
                 ''Width
                 xmyBindList.Add(StringTable.GetString(1132544) + CStr(grvwmain.Columns(mColName).Width))
-                xmyBindList.Add(StringTable.GetString(1801174) & odt.Rows(0)(StringTable.GetString(1801209)))
+                xmyBindList.Add(StringTable.GetString(1801174) & If(odt.Rows.Count > 0, odt.Rows(0)(StringTable.GetString(1801209)), String.Empty))
                 ' Same two-character status convention as the query above. On failure the layout
                 ' is not saved and no audit entry is written.
                 oStr = ConnectionDAL.RunProcess(StringTable.GetString(1801232), xmyBindList, UserGroup, UserCode, SystemDbNames(0), 1)
