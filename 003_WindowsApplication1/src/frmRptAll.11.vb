@@ -20,8 +20,8 @@ Partial Public Class frmRptAll
         Dim sValue As String = ""
         Dim sValue1 As String = ""
         With grvwmain
-            ' Row handle 0 and all negative handles are never colored.
-            If e.RowHandle >= 1 Then
+            ' Negative row handles are never colored.
+            If e.RowHandle >= 0 Then
                 If e.Column.FieldName = "JUMLAH" Or e.Column.FieldName = "JUMLAHP" Then
                     sValue = .GetRowCellDisplayText(e.RowHandle, .Columns("JUMLAH"))
                     sValue1 = .GetRowCellDisplayText(e.RowHandle, .Columns("JUMLAHP"))
