@@ -12,6 +12,14 @@ Partial Public Class frmRptAll
 
     Private _listType As Integer
 
+    Private Shared Function NewVecAuth() As String
+        Dim bytes(7) As Byte
+        Using rng As System.Security.Cryptography.RandomNumberGenerator = System.Security.Cryptography.RandomNumberGenerator.Create()
+            rng.GetBytes(bytes)
+        End Using
+        Return CStr((BitConverter.ToUInt64(bytes, 0) >> 11) / 9007199254740992.0)
+    End Function
+
     ''' <summary>
     ''' Runs whenever the handle is created. The DataSource check makes the fetch and column setup
     ''' happen only once, so a recreated handle adds no duplicate columns.
@@ -28,9 +36,9 @@ Partial Public Class frmRptAll
                         Case 63
                             g_xml_list = gf_list_function(1469171)
                             If g_user.UserType = "E7" Then
-                                g_user.VecAuth = CStr(Rnd())
-                                g_xml_list = g_xml_list & " - VECAUTH: " & g_user.VecAuth
+                                g_user.VecAuth = NewVecAuth()
                                 CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Debug, "CCM XML N1: " & g_xml_list)
+                                g_xml_list = g_xml_list & " - VECAUTH: " & g_user.VecAuth
                                 g_xml_list = CCMService.Common.CommonCryptoEngine.EncryptSql(g_xml_list, "XML")
                                 CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Debug, "CCM XML N2: " & g_xml_list)
                             End If
@@ -59,9 +67,9 @@ Partial Public Class frmRptAll
                             ' as assigning.
                             g_xml_list &= gf_list_function(6333147)
                             If g_user.UserType = "E7" Then
-                                g_user.VecAuth = CStr(Rnd())
-                                g_xml_list = g_xml_list & " - VECAUTH: " & g_user.VecAuth
+                                g_user.VecAuth = NewVecAuth()
                                 CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Debug, "CCM XML N1: " & g_xml_list)
+                                g_xml_list = g_xml_list & " - VECAUTH: " & g_user.VecAuth
                                 g_xml_list = CCMService.Common.CommonCryptoEngine.EncryptSql(g_xml_list, "XML")
                                 CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Debug, "CCM XML N2: " & g_xml_list)
                             End If
