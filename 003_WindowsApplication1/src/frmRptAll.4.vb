@@ -24,7 +24,7 @@ Partial Public Class frmRptAll
 
     ''' <summary>
     ''' Sets up this form for the report number in GblRptID. It checks the licence or the
-    ''' connection, builds the toolbar and rewrites the user column-format file. It then sets the
+    ''' connection, builds the toolbar and creates the user column-format file when missing. It then sets the
     ''' title, template path, visible options and default dates. Nothing is ever assigned to
     ''' Formload, so callers always get Nothing.
     ''' </summary>
@@ -152,22 +152,22 @@ Partial Public Class frmRptAll
                 End If
             Next
 
-            ' This reader is only read when the user format file already exists.
+            ' This reader is only read when the user format file does not yet exist and the defaults file does.
             Dim reader2 As XmlTextReader = New XmlTextReader(Application.StartupPath & "\DefaultFormats\AllReportFormats.xml")
             Dim strcols As String = ""
             Dim strcurnodevalue As String = ""
 
             ' Dir with vbDirectory returns an empty string when the folder is missing, so
-            ' UserFormats is created on first use. The file inside it is not created here.
+            ' UserFormats is created on first use. The file inside it is created below when missing.
             If Dir(Application.StartupPath & "\DefaultFormats" & BackSlash("UserFormats"), vbDirectory) = "" Then
                 MkDir(Application.StartupPath & "\DefaultFormats" & BackSlash("UserFormats"))
             End If
-            ' An existing rptallcolformats.xml is overwritten, not appended to, with values taken
+            ' A missing rptallcolformats.xml is written with values taken
             ' from AllReportFormats.xml. Example input: an element with image="Save", the text
             ' "FormatNames^", an element with Name="Std", the text "wdtPortNames^", then an
             ' element with Name="Wide". The file gets the single line "SaveStdWide" followed by a
             ' line break.
-            If File.Exists(Application.StartupPath & "\DefaultFormats" & BackSlash("UserFormats") & "\rptallcolformats.xml") Then
+            If Not File.Exists(Application.StartupPath & "\DefaultFormats" & BackSlash("UserFormats") & "\rptallcolformats.xml") And File.Exists(Application.StartupPath & "\DefaultFormats\AllReportFormats.xml") Then
 
                 strcols = Application.StartupPath & "\DefaultFormats" & BackSlash("UserFormats") & "\rptallcolformats.xml"
                 Using writer1 As StreamWriter = New StreamWriter(strcols)
@@ -211,6 +211,7 @@ Partial Public Class frmRptAll
                 End Using
 
             End If
+            reader2.Close()
 
 
             ' Clearing first stops the list from doubling on a second call. With exactly one
