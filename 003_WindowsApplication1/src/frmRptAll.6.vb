@@ -26,7 +26,7 @@ Partial Public Class frmRptAll
             Dim mstrArr As String()
             Dim mintArrPos As Integer
             Dim mstrSearch As String = ""
-            Dim fsearch As New frmCommonSearch()
+            Using fsearch As New frmCommonSearch()
             With fsearch
 
                 .Text = "Search Rapports"
@@ -45,6 +45,7 @@ Partial Public Class frmRptAll
                 mstrArr = .ResultList.Split(New Char() {"¥"c})
                 mintArrPos = .Position
             End With
+            End Using
         Catch ex As Exception
             HandleException(ex, Me)
         End Try
@@ -118,19 +119,21 @@ Partial Public Class frmRptAll
     End Sub
 
     Private Sub FillExpressionBuilder()
-        Dim fromop = New FrmExpression()
+        Using fromop = New FrmExpression()
         ' Offsets the dialog from this form's corner, e.g. a form at (200, 150) puts it at (250,
         ' 250).
         fromop.Location = New Point(Me.Location.X + 50, Me.Location.Y + 100)
         fromop.ExpressionGridView = grvwmain
         Dim rslt = fromop.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub FrmGridOptions()
-        Dim grdoption = New FrmGridOptions()
+        Using grdoption = New FrmGridOptions()
         grdoption.Location = New Point(Me.Location.X + 50, Me.Location.Y + 100)
         grdoption.grvOption = grvwmain
         grdoption.ShowDialog(Me)
+        End Using
     End Sub
 
 End Class
