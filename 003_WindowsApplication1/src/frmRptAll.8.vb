@@ -46,6 +46,12 @@ Partial Public Class frmRptAll
             Return ""
         End If
     End Function
+    Private Function CsvField(ByVal value As String) As String
+        If value.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & value.Replace("""", """""") & """"
+        End If
+        Return value
+    End Function
     Private Sub report_csv()
         Dim line As String
         Dim Myfile As String
@@ -56,11 +62,11 @@ Partial Public Class frmRptAll
                 Case 55
                     If CboReport.Text = "Equipment Report" Then
                         Myfile = Me.Savefilename(msave_filename)
-                        ' The writer opens in append mode, so picking an existing file adds the
-                        ' header and rows after its current content instead of replacing it. If
+                        ' The writer overwrites, so picking an existing file replaces its
+                        ' current content. If
                         ' the dialog is cancelled the path is empty, the constructor throws and
                         ' the Catch below reports the error.
-                        csvFile = New StreamWriter(Myfile, True)
+                        csvFile = New StreamWriter(Myfile, False)
                         line = String.Empty
                         line = ""
                         For x = 0 To grvwmain.Columns.Count - 1
@@ -73,7 +79,7 @@ Partial Public Class frmRptAll
                         For y = 0 To grvwmain.RowCount - 1
                             line = ""
                             For z = 0 To grvwmain.Columns.Count - 1
-                                line += grvwmain.GetRowCellValue(y, grvwmain.Columns(z)).ToString.Trim & ","
+                                line += CsvField(grvwmain.GetRowCellValue(y, grvwmain.Columns(z)).ToString.Trim) & ","
                             Next
                             csvFile.WriteLine(line)
                         Next
@@ -131,9 +137,9 @@ Partial Public Class frmRptAll
             Dim GRIDHTML As String = ""
             GRIDHTML = ""
             GRIDHTML += "<table  border='2px' cellpadding='0' cellspacing='0' >"
-            ' The title cell spans the row count plus 15 columns; with 10 rows it spans 25. Each
+            ' The title cell spans the grid's column count. Each
             ' header cell after it spans the grid's column count.
-            GRIDHTML += "<tr style='height:30px'><td align=""center"" colspan='" & (Me.grvwmain.RowCount + 15) & "' style='background-color:Yellow;color: black; font-size:20px;' ><b>E-STATEMENT SHEET</b></td></tr>"
+            GRIDHTML += "<tr style='height:30px'><td align=""center"" colspan='" & (Me.grvwmain.Columns.Count) & "' style='background-color:Yellow;color: black; font-size:20px;' ><b>E-STATEMENT SHEET</b></td></tr>"
             GRIDHTML += "<th colspan='" & (Me.grvwmain.Columns.Count) & "' style='background-color:#FF3399;color: #FFFF66;'>Zone</th>"
             GRIDHTML += "<th colspan='" & (Me.grvwmain.Columns.Count) & "' style='background-color:#FF3399;color: #FFFF66;'>Station : </th>"
             GRIDHTML += "<th colspan='" & (Me.grvwmain.Columns.Count) & "' style='background-color:#FF3399;color: #FFFF66;'>Description : </th>"
@@ -160,8 +166,8 @@ Partial Public Class frmRptAll
             button3Link = New PrintableComponentLink(compositeLink.PrintingSystem)
             button3Link.Component = Me.grConMain
             Dim link1Index As Integer = compositeLink.Links.Add(button3Link)
-            ' DifferentFiles writes each page to its own file instead of one workbook.
-            options.ExportMode = XlsxExportMode.DifferentFiles
+            ' SingleFile writes all pages into one workbook.
+            options.ExportMode = XlsxExportMode.SingleFile
             compositeLink.CreateDocument()
             compositeLink.PrintingSystem.ExportToXlsx(fileName, options)
             CCMUTL.KillProcessXcopy()
@@ -176,10 +182,10 @@ Partial Public Class frmRptAll
 #Region "WordOleFind"
     Private Sub Insert_Report_Style_format()
 
+        Dim connS As New OracleConnection()
         Try
             Dim sqlupdate = ""
             Dim oradb As String
-            Dim connS As New OracleConnection()
             oradb = "Data Source=" & gconn & ";User Id=" & gUser & ";Password=" & gPwd(0) & ";"
             connS = New OracleConnection(oradb)
             connS.Open()
@@ -208,12 +214,13 @@ Partial Public Class frmRptAll
                 sqlupdate = sqlupdate & "INSERT INTO RPT_FORMAT
                                                                     (CHANNEL,USERNAME) 
                                                                     VALUES 
-                                                                        (:styleFormat)"
+                                                                        (:styleFormat, :userName)"
 
                 cmdS = New OracleCommand(sqlupdate, connS)
                 ' The style text is trimmed and bound as a parameter, so its content never becomes
                 ' part of the SQL text.
                 cmdS.Parameters.Add(New OracleParameter("styleFormat", cboStyleFormats.Text.ToString.Trim))
+                cmdS.Parameters.Add(New OracleParameter("userName", gUser))
                 rid = cmdS.ExecuteNonQuery()
             Else
                 Return
@@ -221,6 +228,8 @@ Partial Public Class frmRptAll
 
         Catch ex As Exception
             ProcMsgErr(ex, Me)
+        Finally
+            connS.Dispose()
         End Try
     End Sub
     Private Sub chkDate_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkDate.CheckedChanged
