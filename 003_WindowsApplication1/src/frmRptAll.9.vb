@@ -243,7 +243,7 @@ Partial Public Class frmRptAll
                     LogoImage.Close()
 
                     Dim lcfilename As String = gcApplPath + ".\DocLogo.png"
-                    lpReport.Watermark.RestoreFromXml(gcApplPath + ".\DocLogo.png")
+                    lpReport.Watermark.Image = System.Drawing.Image.FromStream(New MemoryStream(sdFile))
                     If IO.File.Exists(lcfilename) Then
                         Kill(lcfilename)
                     End If

@@ -336,9 +336,10 @@ End Namespace
 
 Namespace DevExpress.XtraPrinting.Drawing
 
-    ' A report's watermark: its text, which RestoreFromXml reads back from a file of <Watermark><Text>…</Text></Watermark>.
+    ' A report's watermark: its text and picture (Image); the text RestoreFromXml reads back from a file of <Watermark><Text>…</Text></Watermark>.
     Public Class Watermark
         Public Property Text As String
+        Public Property Image As System.Drawing.Image
 
         Public Sub RestoreFromXml(path As String)
             Dim doc As New System.Xml.XmlDocument
