@@ -142,6 +142,7 @@ Partial Public Class frmSIPclientDetails
 
             ' An empty return means nothing was picked, so no load is attempted.
             If frmBrowse.pcBrowRetString = String.Empty Then
+                frmBrowse.Dispose()
                 Exit Sub
             End If
             '
@@ -227,10 +228,12 @@ Partial Public Class frmSIPclientDetails
 
                 ' The detail query is rebuilt only when the header row was found.
                 lcSQL = ""
-                lcSQL = lcSQL & ctsAPI & ctsROWNUM
+                lcSQL = ctsSELECT & ctsAPI & ctsROWNUM
                 lcSQL = lcSQL & ctsAND & ctsSynonymnot_details.ccfield2
                 lcSQL = lcSQL & ctsFROM & ctsSIPClientdetails.ccTableName
                 lcSQL = lcSQL & ctsWHERE & ctsSIPClientdetails.ccSIPRefno & ctsEQUAL & lcEnteredValue.Trim.Replace("'", "''") & ctsSingleQuote
+            Else
+                Exit Sub
             End If
 
             If gcEncryptDecrypt = ctsEncrypt Then
