@@ -220,7 +220,7 @@ Partial Public Class frmSIPclientDetails
                     .Add("Frequancy: " + ctxtFreqauncy.Text.Trim)
                     .Add("Authorize status: " + ctxtAuthoStatus.Text.Trim)
                     .Add("Authorize User: " + ctxtAuthoUser.Text.Trim)
-                    .Add("document no: " + ClsAppLib.iMaxCode)
+                    .Add("document no: " & ClsAppLib.iMaxCode)
                     .Add("authorize as: " + sSIPstatus)
                     .Add("Tanure : " + ctxtTenure.Text)
                 End With
