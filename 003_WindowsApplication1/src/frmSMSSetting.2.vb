@@ -142,6 +142,7 @@ Partial Public Class frmSMSSetting
 
             End If
         Catch ex As Exception
+            WaitForm.Instance("Saved", Nothing) = False
             ClientExceptionMessage(ex, Me)
         End Try
 
@@ -194,7 +195,7 @@ Partial Public Class frmSMSSetting
                 pcDbId = ldtparaset.Rows(0)("msgsenderid").ToString.Trim
 
 
-                If pcDbId.ToString = "" Then
+                If pcDbId.ToString = "" Or Not IsNumeric(pcDbId) Then
                     pcDbId = 1
                 Else
                     pcDbId = pcDbId + 1
