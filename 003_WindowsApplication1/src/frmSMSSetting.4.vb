@@ -87,19 +87,19 @@ Partial Public Class frmSMSSetting
                 End If
                 ' This id is kept so ClearControls can reload the same provider after refreshing
                 ' the grid.
-                int_SMSSetID = dt_LoadData(0)("SS_id")
+                int_SMSSetID = dt_LoadData.Rows(0)("SS_id")
                 ' ToString turns a DBNull column into "", so empty database values show as blank
                 ' fields.
-                ctxtProviderLink.Text = Trim(dt_LoadData(0)("SS_providerAPI").ToString)
-                ctxtUserCaption.Text = Trim(dt_LoadData(0)("ss_userCaption").ToString)
-                ctxtUserID.Text = Trim(dt_LoadData(0)("ss_userId").ToString)
-                ctxtPasswdCaption.Text = Trim(dt_LoadData(0)("ss_pwdCaption").ToString)
-                ctxtPassword.Text = Trim(dt_LoadData(0)("ss_Password").ToString)
-                ctxtPhoneCaption.Text = Trim(dt_LoadData(0)("ss_RecPhoneCaption").ToString)
-                ctxtMsgCaption.Text = Trim(dt_LoadData(0)("ss_TextMsgCaption").ToString)
-                ctxtFlashCaption.Text = Trim(dt_LoadData(0)("ss_flashCaption").ToString)
-                ctxtFlashMsg.Text = Trim(dt_LoadData(0)("ss_flash_TextMsg").ToString)
-                ctxtMsgSender.Text = Trim(dt_LoadData(0)("ss_TextMsgSender").ToString)
+                ctxtProviderLink.Text = Trim(dt_LoadData.Rows(0)("SS_providerAPI").ToString)
+                ctxtUserCaption.Text = Trim(dt_LoadData.Rows(0)("ss_userCaption").ToString)
+                ctxtUserID.Text = Trim(dt_LoadData.Rows(0)("ss_userId").ToString)
+                ctxtPasswdCaption.Text = Trim(dt_LoadData.Rows(0)("ss_pwdCaption").ToString)
+                ctxtPassword.Text = Trim(dt_LoadData.Rows(0)("ss_Password").ToString)
+                ctxtPhoneCaption.Text = Trim(dt_LoadData.Rows(0)("ss_RecPhoneCaption").ToString)
+                ctxtMsgCaption.Text = Trim(dt_LoadData.Rows(0)("ss_TextMsgCaption").ToString)
+                ctxtFlashCaption.Text = Trim(dt_LoadData.Rows(0)("ss_flashCaption").ToString)
+                ctxtFlashMsg.Text = Trim(dt_LoadData.Rows(0)("ss_flash_TextMsg").ToString)
+                ctxtMsgSender.Text = Trim(dt_LoadData.Rows(0)("ss_TextMsgSender").ToString)
             End If
         Catch ex As Exception
             ' Errors are reported, not rethrown. Fields set before the failure keep their new
@@ -242,7 +242,7 @@ Partial Public Class frmSMSSetting
             If str_Mode = "" Then
                 Exit Sub
             End If
-            If ctxtFlashMsg.Text = "<<New>>" Or ctxtFlashMsg.Text = "<<Add>>" Then
+            If ctxtFlashMsg.Text <> "<<New>>" And ctxtFlashMsg.Text <> "<<Add>>" And ctxtFlashMsg.Text <> "" Then
 
             Else
                 XtraMessageBox.Show("Enter Flash Message to Proceed!!", "MISSING FLASH MESSAGE INFO" + Me.Text, MessageBoxButtons.OK)
