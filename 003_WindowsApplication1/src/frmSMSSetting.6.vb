@@ -388,9 +388,9 @@ Public Class frmSMSSetting
             lcstr = lcstr & " from tblsmsprovider "
             lcstr = lcstr & " order by tblsmsprovider.nsmsprovider "
             ldData = LD_DataTable(lcstr, gcUserId, gcUserPass, gcDataString(0), lcauth)
-            ' With no rows the grid's DataSource is left as it was.
+            ' The grid is always rebound, so an empty result clears it.
+            Me.gcSMSProvider.DataSource = ldData.DefaultView
             If ldData.Rows.Count > 0 Then
-                Me.gcSMSProvider.DataSource = ldData.DefaultView
                 Me.grvwSMSProvider.OptionsView.ColumnAutoWidth = False
                 Me.grvwSMSProvider.OptionsBehavior.Editable = False
                 SetGridFeatures(Me.grvwSMSProvider)
@@ -588,6 +588,7 @@ Public Class frmSMSSetting
                 Exit Sub
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show("Please Enter Y or N", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                e.Cancel = True
                 ctxtFlashMsg.Focus()
             End If
         Catch ex As Exception
