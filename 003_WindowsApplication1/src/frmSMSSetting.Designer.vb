@@ -386,7 +386,7 @@ Partial Class frmSMSSetting
         '
         Me.LabelControl10.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelControl10.Appearance.Options.UseFont = True
-        Me.LabelControl10.Location = New System.Drawing.Point(270, 123)
+        Me.LabelControl10.Location = New System.Drawing.Point(270, 100)
         Me.LabelControl10.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
         Me.LabelControl10.Name = "LabelControl10"
         Me.LabelControl10.Size = New System.Drawing.Size(81, 14)
@@ -422,7 +422,7 @@ Partial Class frmSMSSetting
         '
         Me.LabelControl8.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelControl8.Appearance.Options.UseFont = True
-        Me.LabelControl8.Location = New System.Drawing.Point(270, 100)
+        Me.LabelControl8.Location = New System.Drawing.Point(270, 123)
         Me.LabelControl8.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
         Me.LabelControl8.Name = "LabelControl8"
         Me.LabelControl8.Size = New System.Drawing.Size(84, 14)
