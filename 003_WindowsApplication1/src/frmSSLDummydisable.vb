@@ -136,6 +136,7 @@ Public Class frmSSLDummydisable
         sfilename = sheader & dtNow.ToString("ddMMyyyyHHmmss") & ".txt"
         Dim objStreamWriter As StreamWriter
         objStreamWriter = New StreamWriter(Active_Text_Path + "\" + sfilename, False, System.Text.Encoding.Default)
+        Try
         Dim sline As String = ""
         ' RowCount counts only the rows that pass the auto filter row, so filtered-out fields are
         ' left out of the file. With no data loaded, the file holds only the EndTemplate line.
@@ -148,7 +149,9 @@ Public Class frmSSLDummydisable
         Next
         sline = "EndTemplate"
         objStreamWriter.WriteLine(sline)
-        objStreamWriter.Close()
+        Finally
+            objStreamWriter.Close()
+        End Try
 
         ' If the file is missing, this returns without calling the loader and without any message.
         If IsFileExists(Active_Text_Path, sfilename) = False Then
@@ -200,6 +203,7 @@ Public Class frmSSLDummydisable
                 .NullStyle = DevExpress.XtraEditors.Controls.StyleIndeterminate.Grayed
                 .NullText = "0"
             End With
+            RaiseEvent filldata()
         Catch ex As Exception
             ShowErrorMsg(ex, Me)
         End Try
