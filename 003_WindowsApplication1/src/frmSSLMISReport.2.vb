@@ -126,7 +126,7 @@ Public Class frmSSLMISReport
                 .mnumandatory.Enabled = True
                 .mnuResetDisplay.Enabled = True
                 .mnuRptSSLMIS.Enabled = True
-                ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Exit, frmMenu.mnuISICmaster)
+                ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Exit, frmMenu.mnuRptSSLMIS)
             End With
             Close()
         End If
@@ -236,9 +236,9 @@ Public Class frmSSLMISReport
             End If
             If ddpTodate.Text <> "" Then
                 lcCommand = ""
-                ' sysdate goes through to_char, which drops the time of day, so a To date equal to
+                ' sysdate goes through trunc, which drops the time of day, so a To date equal to
                 ' today passes.
-                lcCommand = lcCommand & "Select to_char(sysdate,'dd/mm/yyyy') as ""SYSDATE"" , to_date('" & Replace(ddpTodate.Text, "'", "''") & "' , 'dd/mm/yyyy') as ""DATE""  from dual "
+                lcCommand = lcCommand & "Select trunc(sysdate) as ""SYSDATE"" , to_date('" & Replace(ddpTodate.Text, "'", "''") & "' , 'dd/mm/yyyy') as ""DATE""  from dual "
 
                 dt = LD_DataTable(lcCommand, gcUserId, gcUserPass, gcDataString(0), Err_msg)
 
@@ -323,6 +323,7 @@ Public Class frmSSLMISReport
             ' the current culture.
             gfGridGroupSummary.DisplayFormat = "{0:n0}"
             gfGridGroupSummary.ShowInGroupColumnFooter = grVwSSLMISDet.Columns("Total A/c")
+            grVwSSLMISDet.GroupSummary.Clear()
             grVwSSLMISDet.GroupSummary.Add(gfGridGroupSummary)
             grVwSSLMISDet.OptionsView.ShowFooter = True
 
@@ -350,7 +351,7 @@ Public Class frmSSLMISReport
         Next
         ' The name uses day, month, two-digit year, hours, minutes and seconds, so two exports
         ' within the same second get the same file name.
-        fileName = "SSLMISReport_" & Now.ToString("ddMMyyHHmmss") & ".xls"
+        fileName = "SSLMISReport_" & Now.ToString("ddMMyyHHmmss") & ".xlsx"
         Try
             grVwSSLMISDet.ExportToXlsx(gcLocalOutPutFolder & "\" & fileName)
             XtraMessageBox.Show("File Export Sucessfully", Me.Text)
@@ -360,7 +361,9 @@ Public Class frmSSLMISReport
                 .Cmdlg.FileName = fileName
                 .Cmdlg.CheckFileExists = False
                 .Cmdlg.CheckPathExists = True
-                .Cmdlg.ShowDialog()
+                If .Cmdlg.ShowDialog() <> DialogResult.OK Then
+                    Exit Sub
+                End If
             End With
             ' An empty file name from the dialog ends the export. The file already written to
             ' gcLocalOutPutFolder is left in place.
@@ -399,8 +402,8 @@ Public Class frmSSLMISReport
             ddpFromdate.Enabled = True
             ddpTodate.Enabled = True
 
-            ddpFromdate.DateTime = Format(Today, "dd/MM/yyyy")
-            ddpTodate.DateTime = Format(Today, "dd/MM/yyyy")
+            ddpFromdate.DateTime = Today
+            ddpTodate.DateTime = Today
         End If
     End Sub
 End Class
