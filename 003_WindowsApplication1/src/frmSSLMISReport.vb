@@ -122,7 +122,7 @@ Public Class frmSSLMISReport
                 .mnuResetDisplay.Enabled = True
                 .mnuRptSSLMIS.Enabled = True
 
-                ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Exit, frmMenu.mnuISICmaster)
+                ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Exit, frmMenu.mnuRptSSLMIS)
             End With
             grConSSLMISDet.DataSource = Nothing
             Dispose(True)
@@ -202,7 +202,7 @@ Public Class frmSSLMISReport
                     Next
 
                 ElseIf intRetValue = DialogResult.No Then
-                    Exit Sub
+                    RaiseEvent ExitClicked()
                 End If
             End If
 
@@ -349,6 +349,7 @@ Public Class frmSSLMISReport
                 ' the group footer. With n0 a sum of 12345 shows as 12,345, using the current
                 ' culture's separator.
                 item.ShowInGroupColumnFooter = grVwSSLMISDet.Columns("LINECNT") 'If u pass the particular column then summary found will only display under that column 
+                grVwSSLMISDet.GroupSummary.Clear()
                 grVwSSLMISDet.GroupSummary.Add(item)
                 grVwSSLMISDet.OptionsView.ShowFooter = True
                 StylesOfGridView(grVwSSLMISDet)
@@ -388,6 +389,7 @@ Public Class frmSSLMISReport
                 .Cmdlg.CheckFileExists = False
                 .Cmdlg.CheckPathExists = True
                 Dim intButton As DialogResult = .Cmdlg.ShowDialog()
+                If intButton <> DialogResult.OK Then Exit Sub
             End With
 
             If frmMenu.Cmdlg.FileName = "" Then
@@ -426,8 +428,8 @@ Public Class frmSSLMISReport
             ddpFromdate.Enabled = True
             ddpTodate.Enabled = True
             ' Unchecking seeds both dates with today, and today-to-today passes both range checks.
-            ddpFromdate.DateTime = Format(Today, "dd/MM/yyyy")
-            ddpTodate.DateTime = Format(Today, "dd/MM/yyyy")
+            ddpFromdate.DateTime = Today
+            ddpTodate.DateTime = Today
         End If
     End Sub
 
