@@ -79,7 +79,7 @@ Public Class frmSTCIwmsReport
             '-----------------------------------------------
             moLDToolBar.LD_ToolBar(Me, brMainMenu, Bar1, loAlControls)
             ' The ledger date defaults to today each time the form loads.
-            dLedgerDate.DateTime = Format(Today, "dd/MM/yyyy")
+            dLedgerDate.DateTime = Today
             GetCurrentFirm()
             GetLDoutputFolder()
             WaitForm.Instance("Loading...", Me) = False
@@ -183,7 +183,7 @@ Public Class frmSTCIwmsReport
         Dim lcsql As String = ""
         ' The three file names below share this one suffix, so the files of a single run can be
         ' paired up.
-        ltmstring = Format(Now(), "HHMMssss") & ".txt"
+        ltmstring = Format(Now(), "HHmmssss") & ".txt"
         mcwmsSuccessFile = "CCM_Success_" & ltmstring
         mcwmsErrorFile = "CCM_Error_" & ltmstring
         mcwmsLedgerFile = "CCM_Ledger_" & ltmstring
