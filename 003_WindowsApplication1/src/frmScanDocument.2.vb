@@ -293,7 +293,7 @@ Public Class frmScanDocument
                 AxImgThumbnail1.DisplayThumbs()
             Else
                 Dim di As New System.IO.DirectoryInfo(gcLocalOutPutFolder & "\DOCUMENT\")
-                Dim diar1 As System.IO.FileInfo() = di.GetFiles(Trim(mcClientcode) & "*.TIF", System.IO.SearchOption.AllDirectories)
+                Dim diar1 As System.IO.FileInfo() = di.GetFiles(Trim(mcClientcode) & ".TIF", System.IO.SearchOption.AllDirectories)
                 Dim dra As System.IO.FileInfo
 
                 For Each dra In diar1
@@ -521,24 +521,29 @@ Public Class frmScanDocument
                             ' FileMode.Create replaces any zip left over from an earlier download
                             ' for the same client.
                             Dim fs As New FileStream(gcLocalOutPutFolder & "\" & lcSearchstring, FileMode.Create, FileAccess.ReadWrite)
-                            Dim pdfdata() As Byte = CType(ldaLocal.Rows(0)("PSCANNEDDOCUMENT"), Byte())
-                            fs.Write(pdfdata, 0, pdfdata.Length)
-                            fs.Close()
+                            Try
+                                Dim pdfdata() As Byte = CType(ldaLocal.Rows(0)("PSCANNEDDOCUMENT"), Byte())
+                                fs.Write(pdfdata, 0, pdfdata.Length)
+                                pdfdata = Nothing
+                            Finally
+                                fs.Close()
+                            End Try
                             fs = Nothing
-                            pdfdata = Nothing
                             ldrDocument = Nothing
                         Else
                             XtraMessageBox.Show("Document is not been saved in Database", "ZENSATRO:Scan Document")
                             Exit Sub
                         End If
+                    Else
+                        XtraMessageBox.Show(lcErrStr, "ZENSATRO:Scan Document")
+                        Exit Sub
                     End If
                     obar.UnZipToDirectory(gcLocalOutPutFolder & "\" & lcSearchstring, gcLocalOutPutFolder & "\DOCUMENT\", Archive.OverWrite.IfNewer)
                     Dim di As New System.IO.DirectoryInfo(gcLocalOutPutFolder & "\DOCUMENT\")
-                    ' Every TIFF whose name starts with the client code is loaded, one after
+                    ' Every TIFF named after the client code is loaded, one after
                     ' another, into the thumbnail control, so the control ends on the last file
-                    ' listed. The pattern also matches clients whose code begins with this one,
-                    ' e.g. code AB1 also picks up AB12.tif.
-                    Dim diar1 As System.IO.FileInfo() = di.GetFiles(lncClientcode & "*.TIF", System.IO.SearchOption.AllDirectories)
+                    ' listed.
+                    Dim diar1 As System.IO.FileInfo() = di.GetFiles(lncClientcode & ".TIF", System.IO.SearchOption.AllDirectories)
                     Dim dra As System.IO.FileInfo
                     ' This counts the files found, not the pages inside them.
                     mnPagecount = 0
@@ -745,7 +750,7 @@ Public Class frmScanDocument
                 Exit Sub
             End If
             di = New IO.DirectoryInfo(gcLocalOutPutFolder & "\DOCUMENT\")
-            Dim diar1 As IO.FileInfo() = di.GetFiles(Trim(mcClientcode) & "*.TIF", IO.SearchOption.AllDirectories)
+            Dim diar1 As IO.FileInfo() = di.GetFiles(Trim(mcClientcode) & ".TIF", IO.SearchOption.AllDirectories)
             Dim dra As IO.FileInfo
             For Each dra In diar1
                 Kill(dra.FullName)
