@@ -220,7 +220,7 @@ Public Class frmScanDocument
         End If
         Try
             ' Every row starts with CHECKED '0'. The CCMC_ aliases match the grid's field names.
-            l_str = l_str & " SELECT '0' AS CHECKED,CCM_CE_NO,CCM_CLNC_NO CCMC_CLNC_NO,CLNT_NM,CCM_CLNT_ID CCMC_CLNT_ID,CCM_ID_SESSION_DTLS,CCM_ID_CLIENT_COMPANY "
+            l_str = l_str & " SELECT '0' AS CHECKED,CCM_CE_NO CCMC_CE_NO,CCM_CLNC_NO CCMC_CLNC_NO,CLNT_NM,CCM_CLNT_ID CCMC_CLNT_ID,CCM_ID_SESSION_DTLS,CCM_ID_CLIENT_COMPANY "
             l_str &= " FROM " & gc_CasMstr & ", " & gc_ClientMaster
             l_str = l_str & " WHERE CCM_CLNT_ID=CLNT_ID"
             l_str &= " AND CCM_Id_CScty=" & leActype.EditValue & gc_empty
@@ -252,7 +252,7 @@ Public Class frmScanDocument
             l_dtRselectclients = Nothing
 
             l_str = ""
-            l_str = " SELECT '0' as CHECKED,CCM_CE_NO,CCM_CLNC_NO CCMC_CLNC_NO,CLNT_NM,CCM_CLNT_ID CCMC_CLNT_ID,CCM_ID_SESSION_DTLS,CCM_ID_CLIENT_COMPANY " & " FROM " & gc_CasMstr & ", " & gc_ClientMaster & " WHERE CCM_CLNT_ID=CLNT_ID"
+            l_str = " SELECT '0' as CHECKED,CCM_CE_NO CCMC_CE_NO,CCM_CLNC_NO CCMC_CLNC_NO,CLNT_NM,CCM_CLNT_ID CCMC_CLNT_ID,CCM_ID_SESSION_DTLS,CCM_ID_CLIENT_COMPANY " & " FROM " & gc_CasMstr & ", " & gc_ClientMaster & " WHERE CCM_CLNT_ID=CLNT_ID"
             If ConstCheckConn = gc_DATABaseTYPe Then
                 CalculatedSerialNumber = CStr(Rnd())
                 l_str = l_str & " AND SESSIONID = " & CalculatedSerialNumber
@@ -610,7 +610,7 @@ Public Class frmScanDocument
                 l_filename = Trim(lId_CLNT) & gc_ZipExt
                 l_staWorksheets = " SELECT " & " CCM_CE_NO as CE_NO, CCM_CLNT_ID as CLNT_ID, CCM_Id_ACR as ACR " & " FROM " & gc_CasMstr
                 l_staWorksheets = l_staWorksheets & " WHERE CCM_CE_NO = " & lId_CE_NO & gc_empty
-                l_staWorksheets = l_staWorksheets & " AND CCM_CLNT_ID="
+                l_staWorksheets = l_staWorksheets & " AND CCM_CLNT_ID=" & gc_singlequote & grViewClient.GetRowCellValue(grViewClient.FocusedRowHandle, "CCMC_CLNT_ID").ToString.Trim & gc_singlequote
                 If ConstCheckConn = gc_DATABaseTYPe Then
                     CalculatedSerialNumber = CStr(Rnd())
                     l_staWorksheets = l_staWorksheets & " AND SESSIONID = " & CalculatedSerialNumber
@@ -622,14 +622,17 @@ Public Class frmScanDocument
                 If Not l_dt Is Nothing Then
                     If l_dt.Rows.Count > 0 Then
                         With l_dt.Rows(0)
-                            Dim FileStream As System.IO.FileStream = New System.IO.FileStream(gc_FILESAVEPATH & gc_Backslash & l_filename, IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite)
-                            ' The gc_Img_Blob column must hold a byte array. Anything else throws
-                            ' and is logged by ExceptionLog.
-                            Dim data As Byte() = DirectCast(l_dt.Rows(0).Item(gc_Img_Blob), Byte())
-                            FileStream.Write(data, 0, data.Length)
-                            FileStream.Close()
+                            Dim FileStream As System.IO.FileStream = New System.IO.FileStream(gc_FILESAVEPATH & gc_Backslash & l_filename, IO.FileMode.Create, IO.FileAccess.ReadWrite)
+                            Try
+                                ' The gc_Img_Blob column must hold a byte array. Anything else throws
+                                ' and is logged by ExceptionLog.
+                                Dim data As Byte() = DirectCast(l_dt.Rows(0).Item(gc_Img_Blob), Byte())
+                                FileStream.Write(data, 0, data.Length)
+                                data = Nothing
+                            Finally
+                                FileStream.Close()
+                            End Try
                             FileStream = Nothing
-                            data = Nothing
                         End With
                     Else
                         Dim lResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(gc_E486, gc_Info)
