@@ -469,7 +469,7 @@ Me.components = New System.ComponentModel.Container()
         Me.rdgrptypeofrecord.Enabled = False
         Me.rdgrptypeofrecord.Location = New System.Drawing.Point(5, 4)
         Me.rdgrptypeofrecord.Name = "rdgrptypeofrecord"
-        Me.rdgrptypeofrecord.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(0.0!, "&Transmitted Records"), New DevExpress.XtraEditors.Controls.RadioGroupItem(0.0!, "N&on-Transmitted Records")})
+        Me.rdgrptypeofrecord.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(0.0!, "&Transmitted Records"), New DevExpress.XtraEditors.Controls.RadioGroupItem(1.0!, "N&on-Transmitted Records")})
         Me.rdgrptypeofrecord.Size = New System.Drawing.Size(389, 29)
         Me.rdgrptypeofrecord.StyleController = Me.StyleController1
         Me.rdgrptypeofrecord.TabIndex = 0
