@@ -98,7 +98,7 @@ Partial Public Class frmScanSignature
     End Sub
 
 
-    Private Sub frmScanSignature_ScanStarted(sender As Object, e As EventArgs) Handles AxImgScan.ScanStarted
+    Private Sub frmScanSignature_ScanStarted(sender As Object, e As EventArgs) Handles AxImgScan.ScanDone
         Try
             Dim result As Integer = AxImgScan.StopScan()
             Dim c As Integer = AxImgScan.CloseScanner()
