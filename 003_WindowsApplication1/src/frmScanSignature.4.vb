@@ -155,6 +155,10 @@ Partial Public Class frmScanSignature
                     CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Debug, "" + strSql)
                 End If
                 dtData = GetDataTable(strSql, ConnectionString, UserId, ServerNames(0), strError, DbType)
+                If strError.Trim().Substring(0, 2) <> "" Then
+                    XtraMessageBox.Show(strError.Substring(2).Trim(), My.Resources.thongbao + Text, MessageBoxButtons.OK)
+                    Return
+                End If
                 ' The signatory grid is bound to the table's DefaultView, while the client grid is
                 ' bound to the DataTable itself.
                 grConNSDlAuthSign.DataSource = dtData.DefaultView
