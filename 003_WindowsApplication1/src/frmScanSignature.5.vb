@@ -190,7 +190,7 @@ Partial Public Class frmScanSignature
                         drr = DataAccess.GetDataTable(strdrsql, gStrConnectionString, gStrProviderName, gArrSchemaName(0), errmsg, Nothing)
                         If Not drr Is Nothing Then
                             If drr.Rows.Count > 0 Then
-                                If Trim(CStr(drr.Rows(0)("FatherName"))) <> "" Then
+                                If Trim(Convert.ToString(drr.Rows(0)("FatherName"))) <> "" Then
                                     grViewNSDlAuthSign.SetRowCellValue(grViewNSDlAuthSign.FocusedRowHandle, "Captured_Client_RelationName1", drr.Rows(0)("FatherName"))
                                 Else
                                     ' An empty father name shows the message and clears the
@@ -208,7 +208,7 @@ Partial Public Class frmScanSignature
                         drr = DataAccess.GetDataTable(strdrsql, gStrConnectionString, gStrProviderName, gArrSchemaName(0), errmsg, Nothing)
                         If Not drr Is Nothing Then
                             If drr.Rows.Count > 0 Then
-                                If Trim(CStr(drr.Rows(0)("MotherMaidenName"))) <> "" Then
+                                If Trim(Convert.ToString(drr.Rows(0)("MotherMaidenName"))) <> "" Then
                                     grViewNSDlAuthSign.SetRowCellValue(grViewNSDlAuthSign.FocusedRowHandle, "Captured_Client_RelationName1", drr.Rows(0)("MotherMaidenName"))
                                 Else
                                     ' An empty mother maiden name is handled the same way: the
