@@ -29,10 +29,10 @@ Partial Public Class frmScanSignature
         AxImgMain?.ClearDisplay()
 
         Dim strQSelect As String = ""
-        strQSelect += " select Scan_IMG, Signature_IMG"
+        strQSelect += " select Scan_IMG, Signature_IMG, idscanned_img"
         strQSelect += " from TA_NBMASTER"
         ' Single quotes in the customer number are doubled so they stay inside the string literal.
-        strQSelect = strQSelect & " where approved_status='2' and nb_cifno='" & Replace(Convert.ToString(grViewClient.GetRowCellValue(e.RowHandle, "CustNo")), "'", "''")
+        strQSelect = strQSelect & " where approved_status='2' and nb_cifno='" & Replace(Convert.ToString(grViewClient.GetRowCellValue(e.RowHandle, "CustNo")), "'", "''") & "'"
 
         ' Only online connections salt and encrypt the SQL. Other connection types pass the plain
         ' text to GetData.
@@ -59,7 +59,7 @@ Partial Public Class frmScanSignature
                         strQSelect = ""
                         strQSelect += " select scanned_img"
                         strQSelect += " from TA_SCANNED_IMG"
-                        strQSelect = strQSelect & " where approved_status='2' and cust_no='" & Replace(Convert.ToString(grViewClient.GetRowCellValue(e.RowHandle, "CustNo")), "'", "''")
+                        strQSelect = strQSelect & " where approved_status='2' and cust_no='" & Replace(Convert.ToString(grViewClient.GetRowCellValue(e.RowHandle, "CustNo")), "'", "''") & "'"
 
                         If General.ClientConnection = "ONLINE" Then
                             General.RandomKey = CStr(Rnd())
@@ -70,10 +70,10 @@ Partial Public Class frmScanSignature
                         End If
                         dt = GetData(strQSelect, General.constr, General.Str_TypeConnection, General.ServerName(0), v_errmsg, General.ClientConnection)
 
-                        If dt.Rows.Count > 0 Then
+                        If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
                             v_img = dt.Rows(0)("scanned_img")
 
-                            oFS = New System.IO.FileStream(strPath, FileMode.OpenOrCreate, FileAccess.Write)
+                            oFS = New System.IO.FileStream(strPath, FileMode.Create, FileAccess.Write)
                             oFS.Write(v_img, 0, v_img.Length)
                             oFS.Close()
 
@@ -90,7 +90,7 @@ Partial Public Class frmScanSignature
                         strQSelect = ""
                         strQSelect += " select signature_img"
                         strQSelect += " from TA_SIGNATURE_IMG"
-                        strQSelect = strQSelect & " where approved_status='2' and cust_no='" & Replace(Convert.ToString(grViewClient.GetRowCellValue(e.RowHandle, "CustNo")), "'", "''")
+                        strQSelect = strQSelect & " where approved_status='2' and cust_no='" & Replace(Convert.ToString(grViewClient.GetRowCellValue(e.RowHandle, "CustNo")), "'", "''") & "'"
 
                         If General.ClientConnection = "ONLINE" Then
                             General.RandomKey = CStr(Rnd())
@@ -101,10 +101,10 @@ Partial Public Class frmScanSignature
                         End If
                         dt = GetData(strQSelect, General.constr, General.Str_TypeConnection, General.ServerName(0), v_errmsg, General.ClientConnection)
 
-                        If dt.Rows.Count > 0 Then
-                            v_img = dt.Rows(0)("scanned_img")
+                        If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
+                            v_img = dt.Rows(0)("signature_img")
 
-                            oFS = New System.IO.FileStream(strPath, FileMode.OpenOrCreate, FileAccess.Write)
+                            oFS = New System.IO.FileStream(strPath, FileMode.Create, FileAccess.Write)
                             oFS.Write(v_img, 0, v_img.Length)
                             oFS.Close()
 
@@ -120,7 +120,7 @@ Partial Public Class frmScanSignature
                         strQSelect = ""
                         strQSelect += " select idscanned_img, nb_body "
                         strQSelect += " from TA_NBMASTER"
-                        strQSelect = strQSelect & " where approved_status='2' and nb_cifno='" & Replace(Convert.ToString(grViewClient.GetRowCellValue(e.RowHandle, "CustNo")), "'", "''")
+                        strQSelect = strQSelect & " where approved_status='2' and nb_cifno='" & Replace(Convert.ToString(grViewClient.GetRowCellValue(e.RowHandle, "CustNo")), "'", "''") & "'"
 
                         If General.ClientConnection = "ONLINE" Then
                             General.RandomKey = CStr(Rnd())
@@ -131,10 +131,10 @@ Partial Public Class frmScanSignature
                         End If
                         dt = GetData(strQSelect, General.constr, General.Str_TypeConnection, General.ServerName(0), v_errmsg, General.ClientConnection)
 
-                        If dt.Rows.Count > 0 Then
-                            v_img = dt.Rows(0)("scanned_img")
+                        If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
+                            v_img = dt.Rows(0)("idscanned_img")
 
-                            oFS = New System.IO.FileStream(strPath, FileMode.OpenOrCreate, FileAccess.Write)
+                            oFS = New System.IO.FileStream(strPath, FileMode.Create, FileAccess.Write)
                             oFS.Write(v_img, 0, v_img.Length)
                             oFS.Close()
 
