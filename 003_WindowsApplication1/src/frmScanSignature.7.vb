@@ -225,12 +225,13 @@ Public Class frmScanSignature
                     End If
                     AxImgMain.ClearDisplay()
                     ImgCl.ClearDisplay()
-                    ' Unlike the CDSL path, answering No here does not stop the click: the scan
-                    ' still runs to the same path.
+                    ' As in the CDSL path, answering No stops the click; Yes deletes the old
+                    ' file first.
                     If System.IO.File.Exists(lcSignFileName) = True Then
-                        If (XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " + Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
-                            Kill(lcSignFileName)
+                        If (XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " + Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No) Then
+                            Exit Sub
                         End If
+                        Kill(lcSignFileName)
                     End If
 
                     With AxImgScan
@@ -271,15 +272,15 @@ Public Class frmScanSignature
                     lcnow = Format(Now, "HHMMSS")
 
 
-                    Dim lcFrom As String = gcLocalOutPutFolder + "nsdlauth" + grViewClient.GetRowCellValue(grViewClient.FocusedRowHandle, "NCOMMONCLIENTNUMBER").ToString.Trim + ".csv"
-                    Dim filenamensdlauth As String = "nsdlauth" + grViewClient.GetRowCellValue(grViewClient.FocusedRowHandle, "NCOMMONCLIENTNUMBER").ToString.Trim + ".csv"
-                    ' Append is False, so an existing file at this path is overwritten.
-                    ' Encoding.Default is the system ANSI code page.
-                    Dim sw As New StreamWriter(gcLocalOutPutFolder + "\" + filenamensdlauth, False, System.Text.Encoding.Default)
+                    Dim lcFrom As String = gcLocalOutPutFolder + "\nsdlauth" + CStr(mnClnumber) + ".csv"
+                    Dim filenamensdlauth As String = "nsdlauth" + CStr(mnClnumber) + ".csv"
                     Dim lcdetails As String = ""
                     If System.IO.File.Exists(lcFrom) Then
                         Kill(lcFrom)
                     End If
+                    ' Append is False, so an existing file at this path is overwritten.
+                    ' Encoding.Default is the system ANSI code page.
+                    Using sw As New StreamWriter(gcLocalOutPutFolder + "\" + filenamensdlauth, False, System.Text.Encoding.Default)
                     ' Writing stops at the first row whose category is blank, and rows below it
                     ' are never written. The placeholder row Refresh loads for account type 2
                     ' holds a single space, which Trim turns blank, so that row ends the list.
@@ -300,6 +301,7 @@ Public Class frmScanSignature
                     ' row was written.
                     sw.WriteLine(",,,,")
                     sw.Close()
+                    End Using
 
                     ' The 41000-byte cap is checked after the CSV is written but before any
                     ' procedure runs or any upload, so an oversized scan changes nothing on the
@@ -316,7 +318,7 @@ Public Class frmScanSignature
                     With larrdp
                         .Add("oresult¥O¥C¥")
                         .Add("iuact¥I¥C¥I")
-                        .Add("incommonclientnumber¥I¥N¥" & grViewClient.GetRowCellValue(grViewClient.FocusedRowHandle, "NCOMMONCLIENTNUMBER").ToString.Trim)
+                        .Add("incommonclientnumber¥I¥N¥" & CStr(mnClnumber))
                     End With
                     Dim lcreturn As String = ""
                     ' sp_createclsign runs before either upload, so if an upload below fails, this
@@ -450,9 +452,10 @@ Public Class frmScanSignature
                     AxImgMain.ClearDisplay()
                     ImgCl.ClearDisplay()
                     If System.IO.File.Exists(lcSignFileName) = True Then
-                        If (XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " + Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
-                            Kill(lcSignFileName)
+                        If (XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " + Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No) Then
+                            Exit Sub
                         End If
+                        Kill(lcSignFileName)
                     End If
 
                     With AxImgScan
@@ -919,7 +922,7 @@ Public Class frmScanSignature
                         dtquick = LD_DataTable(lcsql, gcUserId, gcUserPass, gcDataString(0), lcHeader)
                         If dtquick.Rows.Count > 0 Then
                             bytes = CType(dtquick.Rows(0)("PSCANNEDIMAGE"), Byte())
-                            Dim outExcelfile As New IO.FileStream(lcFileName, FileMode.OpenOrCreate, FileAccess.Write)
+                            Dim outExcelfile As New IO.FileStream(lcFileName, FileMode.Create, FileAccess.Write)
                             outExcelfile.Write(bytes, 0, bytes.Length)
                             outExcelfile.Close()
                             AxImgMain.Image = lcFileName
@@ -937,7 +940,7 @@ Public Class frmScanSignature
                         dtquick = LD_DataTable(lcsql, gcUserId, gcUserPass, gcDataString(0), lcHeader)
                         If dtquick.Rows.Count > 0 Then
                             bytes = CType(dtquick.Rows(0)("PSCANNEDIMAGE"), Byte())
-                            Dim outExcelfile As New IO.FileStream(lcFileName, FileMode.OpenOrCreate, FileAccess.Write)
+                            Dim outExcelfile As New IO.FileStream(lcFileName, FileMode.Create, FileAccess.Write)
                             outExcelfile.Write(bytes, 0, bytes.Length)
                             outExcelfile.Close()
                             AxImgMain.Image = lcFileName
@@ -955,7 +958,7 @@ Public Class frmScanSignature
                         dtquick = LD_DataTable(lcsql, gcUserId, gcUserPass, gcDataString(0), lcHeader)
                         If dtquick.Rows.Count > 0 Then
                             bytes = CType(dtquick.Rows(0)("PSCANNEDIMAGE"), Byte())
-                            Dim outExcelfile As New IO.FileStream(lcFileName, FileMode.OpenOrCreate, FileAccess.Write)
+                            Dim outExcelfile As New IO.FileStream(lcFileName, FileMode.Create, FileAccess.Write)
                             outExcelfile.Write(bytes, 0, bytes.Length)
                             outExcelfile.Close()
                             AxImgMain.Image = lcFileName
