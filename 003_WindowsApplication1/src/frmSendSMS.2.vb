@@ -103,6 +103,7 @@ Partial Public Class frmSendSMS
                         End If
                         ' Matches the template by description, without regard to case because of
                         ' Option Compare Text. If several rows match, the last one wins.
+                        strMessageTemplate = ""
                         For intRowSMSmsg As Integer = 0 To grvwMessage.RowCount - 1
                             If grvwMessage.GetRowCellValue(intRowSMSmsg, "MS_DESCR").ToString.Trim = strMessage Then
                                 strMessageTemplate = grvwMessage.GetRowCellValue(intRowSMSmsg, "MS_ID").ToString.Trim()
@@ -241,9 +242,8 @@ Partial Public Class frmSendSMS
                                         ' becomes the registration number.
                                         If strMultipleClientNumber = "<<" Then
                                             strMessageTemplate = strMessageTemplate.Replace("<<", grvwSMSDetail.GetRowCellValue(intRow, "CLIENT_MOBILE_NO").ToString.Trim)
-                                        ElseIf strMultipleClientNumber = ">>" Then
-                                            strMessageTemplate = strMessageTemplate.Replace(">>", grvwSMSDetail.GetRowCellValue(intRow, "Registration_Number").ToString.Trim)
                                         End If
+                                        strMessageTemplate = strMessageTemplate.Replace(">>", grvwSMSDetail.GetRowCellValue(intRow, "Registration_Number").ToString.Trim)
                                     Case 3
                                         strFirstPart = "CLIENT_MOBILE_NO"
                                         If Not (strMessageTemplate.IndexOf(strMultipleClientNumber) > 0) Then
@@ -263,9 +263,8 @@ Partial Public Class frmSendSMS
                                         End If
                                         If strMultipleClientNumber = "<<" Then
                                             strMessageTemplate = strMessageTemplate.Replace("<<", grvwSMSDetail.GetRowCellValue(intRow, "CLIENT_MOBILE_NO").ToString.Trim)
-                                        ElseIf strMultipleClientNumber = ">>" Then
-                                            strMessageTemplate = strMessageTemplate.Replace(">>", grvwSMSDetail.GetRowCellValue(intRow, "Registration_Number").ToString.Trim)
                                         End If
+                                        strMessageTemplate = strMessageTemplate.Replace(">>", grvwSMSDetail.GetRowCellValue(intRow, "Registration_Number").ToString.Trim)
                                     Case 4
                                         strFirstPart = "CLIENT_MOBILE_NO"
                                         If Not (strMessageTemplate.IndexOf(strMultipleClientNumber) > 0) Then
@@ -285,9 +284,8 @@ Partial Public Class frmSendSMS
                                         End If
                                         If strMultipleClientNumber = "<<" Then
                                             strMessageTemplate = strMessageTemplate.Replace("<<", grvwSMSDetail.GetRowCellValue(intRow, "CLIENT_MOBILE_NO").ToString.Trim)
-                                        ElseIf strMultipleClientNumber = ">>" Then
-                                            strMessageTemplate = strMessageTemplate.Replace(">>", grvwSMSDetail.GetRowCellValue(intRow, "Registration_Number").ToString.Trim)
                                         End If
+                                        strMessageTemplate = strMessageTemplate.Replace(">>", grvwSMSDetail.GetRowCellValue(intRow, "Registration_Number").ToString.Trim)
                                     Case 5
                                         strFirstPart = "CLIENT_MOBILE_NO"
                                         If Not (strMessageTemplate.IndexOf(strMultipleClientNumber) > 0) Then
@@ -307,9 +305,8 @@ Partial Public Class frmSendSMS
                                         End If
                                         If strMultipleClientNumber = "<<" Then
                                             strMessageTemplate = strMessageTemplate.Replace("<<", grvwSMSDetail.GetRowCellValue(intRow, "CLIENT_MOBILE_NO").ToString.Trim)
-                                        ElseIf strMultipleClientNumber = ">>" Then
-                                            strMessageTemplate = strMessageTemplate.Replace(">>", grvwSMSDetail.GetRowCellValue(intRow, "Registration_Number").ToString.Trim)
                                         End If
+                                        strMessageTemplate = strMessageTemplate.Replace(">>", grvwSMSDetail.GetRowCellValue(intRow, "Registration_Number").ToString.Trim)
                                     Case 6
                                         strFirstPart = "CLIENT_MOBILE_NO"
                                         If Not (strMessageTemplate.IndexOf(strMultipleClientNumber) > 0) Then
@@ -322,9 +319,8 @@ Partial Public Class frmSendSMS
                                         ' the new ones built above.
                                         If strMultipleClientNumber = "<<" Then
                                             strMessageTemplate = strMessageTemplate.Replace("<<", strFromField)
-                                        ElseIf strMultipleClientNumber = ">>" Then
-                                            strMessageTemplate = strMessageTemplate.Replace(">>", strToField)
                                         End If
+                                        strMessageTemplate = strMessageTemplate.Replace(">>", strToField)
                                 End Select
                             End If
                         End While
