@@ -83,7 +83,7 @@ Partial Public Class frmSendSMS : Inherits DevExpress.XtraEditors.XtraForm : Imp
                 ls_sql &= " a.cust_type_cd CUSTOMER_TYPE_CD, "
                 ls_sql &= " e.cust_type_desc CUSTOMER_TYPE_DESC, "
                 ls_sql &= " a.introduced_by INTRODUCED_BY_ID "
-                ls_sql &= " FROM client_brok_dtl_vw a, client_addr_dtl d, client_custody_type_vw e, res_emp_vw f "
+                ls_sql &= " FROM client_brok_dtl_vw a, client_addr_dtl d, client_custody_type_vw e "
                 ls_sql &= " WHERE a.account_i = d.account_i (+) "
                 ls_sql &= " AND a.account_i = e.account_i (+) "
                 ls_sql &= " AND a.account_i =  " & ls_clno
@@ -101,8 +101,8 @@ Partial Public Class frmSendSMS : Inherits DevExpress.XtraEditors.XtraForm : Imp
                 ls_sql &= " e.cust_type_desc CUSTOMER_TYPE_DESC, "
                 ls_sql &= " a.introduced_by INTRODUCED_BY_ID "
                 ' Only this case qualifies the broker view with the ROCEAN schema.
-                ls_sql &= " FROM ROCEAN.client_brok_dtl_vw a, client_addr_dtl d, client_custody_type_vw e, ldad_vw f, "
-                ls_sql &= " res_emp_vw g, ccm_ldusers_vw h "
+                ls_sql &= " FROM ROCEAN.client_brok_dtl_vw a, client_addr_dtl d, "
+                ls_sql &= " client_custody_type_vw e "
                 ls_sql &= " WHERE a.account_i = d.account_i (+) "
                 ls_sql &= " AND a.account_i = e.account_i (+) "
                 ls_sql &= " AND a.account_i =  " & ls_clno
@@ -119,7 +119,7 @@ Partial Public Class frmSendSMS : Inherits DevExpress.XtraEditors.XtraForm : Imp
                 ls_sql &= " a.cust_type_cd CUSTOMER_TYPE_CD, "
                 ls_sql &= " e.cust_type_desc CUSTOMER_TYPE_DESC, "
                 ls_sql &= " a.introduced_by INTRODUCED_BY_ID "
-                ls_sql &= " FROM client_brok_dtl_vw a, client_addr_dtl d, client_custody_type_vw e, res_emp_vw f, ccm_ldusers_vw g "
+                ls_sql &= " FROM client_brok_dtl_vw a, client_addr_dtl d, client_custody_type_vw e "
                 ls_sql &= " WHERE a.account_i = d.account_i (+) "
                 ls_sql &= " AND a.account_i = e.account_i (+) "
                 ls_sql &= " AND a.account_i =  " & ls_clno
@@ -136,8 +136,8 @@ Partial Public Class frmSendSMS : Inherits DevExpress.XtraEditors.XtraForm : Imp
                 ls_sql &= " a.cust_type_cd CUSTOMER_TYPE_CD, "
                 ls_sql &= " e.cust_type_desc CUSTOMER_TYPE_DESC, "
                 ls_sql &= " a.introduced_by INTRODUCED_BY_ID "
-                ls_sql &= " FROM client_brok_dtl_vw a, client_addr_dtl d, client_custody_type_vw e, mim_trader_vw f,  "
-                ls_sql &= " ccm_ldusers_vw g  "
+                ls_sql &= " FROM client_brok_dtl_vw a, client_addr_dtl d,  "
+                ls_sql &= " client_custody_type_vw e  "
                 ls_sql &= " WHERE a.account_i = d.account_i (+) "
                 ls_sql &= " AND a.account_i = e.account_i (+) "
                 ls_sql &= " AND a.account_i =  " & ls_clno
