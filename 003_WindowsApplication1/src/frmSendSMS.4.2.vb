@@ -96,6 +96,7 @@ Partial Public Class frmSendSMS
                             End If
                             ' There is no Exit For, so if several templates match, the last one
                             ' wins.
+                            lc_SMSMessage = ""
                             For k = 0 To grvwMessage.RowCount - 1
                                 If grvwMessage.GetRowCellValue(k, "CCLIENTSTATUS").ToString.Trim() = lc_EnteredBy Then
                                     lc_SMSMessage = grvwMessage.GetRowCellValue(k, "Message").ToString.Trim()
@@ -112,8 +113,8 @@ Partial Public Class frmSendSMS
                                 lc_OldBankDetail = ""
                                 lc_NewBankDetail = ""
                                 If grvwSMSDetail.GetRowCellValue(i, "OLDCBANKNAME").ToString.Trim() <> grvwSMSDetail.GetRowCellValue(i, "NEWCBANKNAME").ToString.Trim() Then
-                                    lc_OldBankDetail = lc_OldBankDetail & "\r\nBank Name: " & grvwSMSDetail.GetRowCellValue(i, "OLDCBANKNAME").ToString.Trim()
-                                    lc_NewBankDetail = lc_NewBankDetail & "\r\nBank Name: " & grvwSMSDetail.GetRowCellValue(i, "NEWCBANKNAME").ToString.Trim()
+                                    lc_OldBankDetail = lc_OldBankDetail & vbCrLf & "Bank Name: " & grvwSMSDetail.GetRowCellValue(i, "OLDCBANKNAME").ToString.Trim()
+                                    lc_NewBankDetail = lc_NewBankDetail & vbCrLf & "Bank Name: " & grvwSMSDetail.GetRowCellValue(i, "NEWCBANKNAME").ToString.Trim()
 
                                 End If
                                 If grvwSMSDetail.GetRowCellValue(i, "OLDCBANKACCOUNTNUMBER").ToString.Trim() <> grvwSMSDetail.GetRowCellValue(i, "NEWCBANKACCOUNTNUMBER").ToString.Trim() Then
@@ -163,11 +164,11 @@ Partial Public Class frmSendSMS
                                     lc_CharBefore = lc_SMSMessage.Substring(lc_BeginValue, miExpo - lc_BeginValue + 3)
                                     lc_SMSMessage = lc_SMSMessage.Replace(lc_CharBefore, " ")
                                 Else
-                                    ' Substring needs at least one character after the "%". Tokens
+                                    ' A "%" at the very end is read alone, with nothing after it. Tokens
                                     ' %1 to %6 come from the first client-details row. %O and %N
                                     ' are filled only inside the type cases below. Replace fills
                                     ' every occurrence of a token at once.
-                                    lc_CharAfter = lc_SMSMessage.Substring(miExpo, 2)
+                                    lc_CharAfter = lc_SMSMessage.Substring(miExpo, Math.Min(2, lc_SMSMessage.Length - miExpo))
                                     If lc_CharAfter = "%1" Then
                                         lc_SMSMessage = lc_SMSMessage.Replace("%1", ClientDetailDt.Rows(0)("Client Status").ToString.Trim())
                                     ElseIf lc_CharAfter = "%2" Then
@@ -330,6 +331,9 @@ Partial Public Class frmSendSMS
                                                 lc_SMSMessage = lc_SMSMessage.Replace("%N", lc_NewBankDetail)
                                             End If
                                     End Select
+                                    If lc_SMSMessage.IndexOf(lc_CharAfter) = miExpo Then
+                                        lc_SMSMessage = lc_SMSMessage.Replace(lc_CharAfter, " ")
+                                    End If
                                 End If
                             End While
                             ' One Replace removes every bracket. A message whose only "(" is at
