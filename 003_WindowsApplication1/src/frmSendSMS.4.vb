@@ -47,6 +47,11 @@ Partial Public Class frmSendSMS
         arResult = ExecuteQuery(sSQL, CommonVariables.ApiUrl, CommonVariables.Cmd_URL, _
                                      CommonVariables.Database(0), sError, CommonVariables.DatabaseType)
 
+        If sError <> "" Then
+            ShowErrorMessage(New Exception(sError), Me)
+            Exit Sub
+        End If
+
 
         ' With a Nothing result or zero rows, the grid keeps whatever source and layout it already
         ' had.
@@ -80,7 +85,7 @@ Partial Public Class frmSendSMS
 
 
     ''' <summary>
-    ''' Unlike the SMS type load, failures here are caught and shown to the user.
+    ''' Failures here are caught and shown to the user.
     ''' </summary>
     Private Sub LoadData_Message()
         Try
