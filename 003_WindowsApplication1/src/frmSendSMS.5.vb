@@ -153,18 +153,18 @@ Partial Public Class frmSendSMS
                         l_sql_cust_sms = l_sql_cust_sms & ""
                         l_sql_cust_sms = l_sql_cust_sms & ""
                         l_sql_cust_sms = l_sql_cust_sms & ""
-                        ' The date is inserted as the DateTime's default string form, and to_date
-                        ' reads it back with the MM/dd/yyyy mask. The same pattern is used for
-                        ' every date placed in this query.
-                        l_sql_cust_sms = l_sql_cust_sms & " AND a.TrnDate>= to_date('" & Me.dtFromDate.DateTime & "','MM/dd/yyyy')"
-                        l_sql_cust_sms = l_sql_cust_sms & " AND a.TrnDate<= to_date('" & Me.dtTodate.DateTime & "','MM/dd/yyyy')"
+                        ' The date is written in invariant MM/dd/yyyy form, and to_date reads it
+                        ' back with the same mask. So are the portfolio dates below, except the
+                        ' Saving Portfolio ones whose mask is not written here.
+                        l_sql_cust_sms = l_sql_cust_sms & " AND a.TrnDate>= to_date('" & Me.dtFromDate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
+                        l_sql_cust_sms = l_sql_cust_sms & " AND a.TrnDate<= to_date('" & Me.dtTodate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
 
                         ' This date filter is appended to the shared l_sqlwhere. Later cases put
                         ' l_sqlwhere in front of their own table fragments. A portfolio row that
                         ' comes before the information row in the grid is built before this filter
                         ' is added.
-                        l_sqlwhere = l_sqlwhere & " where f.TrnDate >= to_date('" & Me.dtFromDate.DateTime & "','MM/dd/yyyy')"
-                        l_sqlwhere = l_sqlwhere & " and f.TrnDate<= to_date('" & Me.dtTodate.DateTime & "','MM/dd/yyyy')"
+                        l_sqlwhere = l_sqlwhere & " where f.TrnDate >= to_date('" & Me.dtFromDate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
+                        l_sqlwhere = l_sqlwhere & " and f.TrnDate<= to_date('" & Me.dtTodate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
 
                     Case 2 ' Stock Portfolio
                         l_sql_bctt = ""
@@ -183,8 +183,8 @@ Partial Public Class frmSendSMS
                         l_sqltable_bctt = l_sqltable_bctt & ""
                         l_sqltable_bctt = l_sqltable_bctt & ""
                         l_sqltable_bctt = l_sqltable_bctt & ""
-                        l_sqltable_bctt = l_sqltable_bctt & "" & Me.dtFromDate.DateTime & "','MM/dd/yyyy')"
-                        l_sqltable_bctt = l_sqltable_bctt & "" & Me.dtTodate.DateTime & "','MM/dd/yyyy')"
+                        l_sqltable_bctt = l_sqltable_bctt & "" & Me.dtFromDate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
+                        l_sqltable_bctt = l_sqltable_bctt & "" & Me.dtTodate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
                         ' Prefixing l_sqlwhere here captures its value at this point in the loop.
                         ' Changes made to it later do not reach this fragment.
                         l_sqltable_bctt = l_sqlwhere & l_sqltable_bctt
@@ -206,8 +206,8 @@ Partial Public Class frmSendSMS
                         l_sqltable_cshp = l_sqltable_cshp & ""
                         l_sqltable_cshp = l_sqltable_cshp & ""
                         l_sqltable_cshp = l_sqltable_cshp & ""
-                        l_sqltable_cshp = l_sqltable_cshp & "" & Me.dtFromDate.DateTime & "','MM/dd/yyyy')"
-                        l_sqltable_cshp = l_sqltable_cshp & "" & Me.dtTodate.DateTime & "','MM/dd/yyyy')"
+                        l_sqltable_cshp = l_sqltable_cshp & "" & Me.dtFromDate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
+                        l_sqltable_cshp = l_sqltable_cshp & "" & Me.dtTodate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
                         l_sqltable_cshp = l_sqlwhere & l_sqltable_cshp
 
                     Case 4 ' Loan Portfolio
@@ -229,8 +229,8 @@ Partial Public Class frmSendSMS
                         l_sqltable_hd = l_sqltable_hd & ""
                         l_sqltable_hd = l_sqltable_hd & ""
                         l_sqltable_hd = l_sqltable_hd & ""
-                        l_sqltable_hd = l_sqltable_hd & "" & Me.dtFromDate.DateTime & "','MM/dd/yyyy')"
-                        l_sqltable_hd = l_sqltable_hd & "" & Me.dtTodate.DateTime & "','MM/dd/yyyy')"
+                        l_sqltable_hd = l_sqltable_hd & "" & Me.dtFromDate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
+                        l_sqltable_hd = l_sqltable_hd & "" & Me.dtTodate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
                         l_sqltable_hd = l_sqlwhere & l_sqltable_hd
 
                     Case 5 ' Placement Portfolio
@@ -252,8 +252,8 @@ Partial Public Class frmSendSMS
                         l_sqltable_ptkh = l_sqltable_ptkh & ""
                         l_sqltable_ptkh = l_sqltable_ptkh & ""
                         l_sqltable_ptkh = l_sqltable_ptkh & ""
-                        l_sqltable_ptkh = l_sqltable_ptkh & "" & Me.dtFromDate.DateTime & "','MM/dd/yyyy')"
-                        l_sqltable_ptkh = l_sqltable_ptkh & "" & Me.dtTodate.DateTime & "','MM/dd/yyyy')"
+                        l_sqltable_ptkh = l_sqltable_ptkh & "" & Me.dtFromDate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
+                        l_sqltable_ptkh = l_sqltable_ptkh & "" & Me.dtTodate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
                         l_sqltable_ptkh = l_sqlwhere & l_sqltable_ptkh
 
                     Case 6 ' Saving Portfolio
@@ -277,7 +277,7 @@ Partial Public Class frmSendSMS
                         l_sql_ptpn_sub = l_sql_ptpn_sub & ""
                         l_sql_ptpn_sub = l_sql_ptpn_sub & ""
                         l_sql_ptpn_sub = l_sql_ptpn_sub & "" & Me.dtFromDate.DateTime & ""
-                        l_sql_ptpn_sub = l_sql_ptpn_sub & "" & Me.dtTodate.DateTime & "','MM/dd/yyyy')"
+                        l_sql_ptpn_sub = l_sql_ptpn_sub & "" & Me.dtTodate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
                         l_sql_ptpn_sub = l_sql_ptpn_sub & ""
                         l_sql_ptpn_sub = l_sql_ptpn_sub & ""
                         l_sql_ptpn_sub = l_sql_ptpn_sub & ""
@@ -294,7 +294,7 @@ Partial Public Class frmSendSMS
                         l_sql_ptpn_sub = l_sql_ptpn_sub & ""
                         l_sql_ptpn_sub = l_sql_ptpn_sub & ""
                         l_sql_ptpn_sub = l_sql_ptpn_sub & "" & Me.dtFromDate.DateTime & ""
-                        l_sql_ptpn_sub = l_sql_ptpn_sub & "" & Me.dtTodate.DateTime & "','MM/dd/yyyy')"
+                        l_sql_ptpn_sub = l_sql_ptpn_sub & "" & Me.dtTodate.DateTime.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','MM/dd/yyyy')"
                         l_sql_ptpn_sub = l_sql_ptpn_sub & ""
                         l_sql_ptpn_sub = l_sql_ptpn_sub & ""
                         l_sql_ptpn_sub = l_sql_ptpn_sub & ""
@@ -410,10 +410,9 @@ Partial Public Class frmSendSMS
                 For l_row As Integer = 1 To l_strarr.Count - 1
                     l_sql_end = l_sql_end & l_strarr(0).ToString & "," & l_strarr(l_row).ToString & "),("
                 Next
-                ' The cut length comes from the untrimmed string but is applied to the trimmed
-                ' one. It stays in range only while Trim removes no more than five characters. An
-                ' out-of-range cut throws and is handled by the catch below.
-                l_sql_end = "" & l_sql_end.Trim.Substring(0, l_sql_end.Length - 5)
+                ' The cut removes the trailing three-character separator from the trimmed
+                ' string.
+                l_sql_end = "" & l_sql_end.Trim.Substring(0, l_sql_end.Trim.Length - 3)
             End If
 
             ' l_strcount is inserted both before "from" and after the closing alias. It holds
