@@ -118,21 +118,20 @@ Partial Public Class frmSendSMS
                                 sTempSelectQry1 = sTempSelectQry1 & " AND tblclientinward.cclientstatus in ('I','R')"
 
 
-                                ' The picker's DateTime is turned into text by the current
-                                ' culture. The TO_DATE mask expects the text to start as
-                                ' dd/mm/yyyy.
-                                sTempSelectQry1 = sTempSelectQry1 & " and (to_date(to_char(tblclientinward.dentrydate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime & "','dd/mm/yyyy') "
+                                ' The picker's DateTime is written as dd/mm/yyyy text, which
+                                ' is the form the TO_DATE mask expects.
+                                sTempSelectQry1 = sTempSelectQry1 & " and (to_date(to_char(tblclientinward.dentrydate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') "
                                 ' Converting the column through to_char and back with a date-only
                                 ' mask drops its time, so entries made at any time on the To date
                                 ' are still included.
-                                sTempSelectQry1 = sTempSelectQry1 & " and to_date(to_char(tblclientinward.dentrydate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime & "','dd/mm/yyyy') ) "
+                                sTempSelectQry1 = sTempSelectQry1 & " and to_date(to_char(tblclientinward.dentrydate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') ) "
 
                                 ' This appends to sCol1 itself rather than to a copy. Cases 2 to 6
                                 ' prepend sCol1 as it stands when they run, so if the New Client
                                 ' row comes before them in grvwSMSType, their change queries also
                                 ' require the account-open date to fall in the range.
-                                sCol1 = sCol1 & " and (to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime & "','dd/mm/yyyy') "
-                                sCol1 = sCol1 & " and to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime & "','dd/mm/yyyy') ) "
+                                sCol1 = sCol1 & " and (to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') "
+                                sCol1 = sCol1 & " and to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') ) "
 
                             Case 2
                                 sTempSelectQry2 = ""
@@ -159,8 +158,8 @@ Partial Public Class frmSendSMS
                                 sTempWhereCondition2 = sTempWhereCondition2 & " and tblclmast.cclientstatus='T'"
                                 sTempWhereCondition2 = sTempWhereCondition2 & " and (tblcldetailsaudit.OLDCCLIENTADDRESS1<>tblcldetailsaudit.NEWCCLIENTADDRESS1) "
 
-                                sTempWhereCondition2 = sTempWhereCondition2 & " and (to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime & "','dd/mm/yyyy') "
-                                sTempWhereCondition2 = sTempWhereCondition2 & " and to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime & "','dd/mm/yyyy') ) "
+                                sTempWhereCondition2 = sTempWhereCondition2 & " and (to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') "
+                                sTempWhereCondition2 = sTempWhereCondition2 & " and to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') ) "
 
 
                                 ' The shared base conditions go in front because the type's own
@@ -184,8 +183,8 @@ Partial Public Class frmSendSMS
                                 ' row.
                                 sTempWhereCondition3 = sTempWhereCondition3 & " and (tblcldetailsaudit.OLDCCORROSADDRESS1<>tblcldetailsaudit.NEWCCORROSADDRESS1 )"
 
-                                sTempWhereCondition3 = sTempWhereCondition3 & " and (to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime & "','dd/mm/yyyy') "
-                                sTempWhereCondition3 = sTempWhereCondition3 & " and to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime & "','dd/mm/yyyy') ) "
+                                sTempWhereCondition3 = sTempWhereCondition3 & " and (to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') "
+                                sTempWhereCondition3 = sTempWhereCondition3 & " and to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') ) "
                                 sTempWhereCondition3 = sCol1 + sTempWhereCondition3
                             Case 4
                                 sTempSelectQry4 = ""
@@ -208,8 +207,8 @@ Partial Public Class frmSendSMS
                                 ' with both values present and different are kept.
                                 sTempWhereCondition4 = sTempWhereCondition4 & " and (tblcldetailsaudit.oldcpannumber<>tblcldetailsaudit.newcpannumber)"
 
-                                sTempWhereCondition4 = sTempWhereCondition4 & " and (to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime & "','dd/mm/yyyy') "
-                                sTempWhereCondition4 = sTempWhereCondition4 & " and to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime & "','dd/mm/yyyy') ) "
+                                sTempWhereCondition4 = sTempWhereCondition4 & " and (to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') "
+                                sTempWhereCondition4 = sTempWhereCondition4 & " and to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') ) "
 
                                 sTempWhereCondition4 = sCol1 + sTempWhereCondition4
                             Case 5
@@ -233,8 +232,8 @@ Partial Public Class frmSendSMS
                                 ' audit rows with both values present and different are kept.
                                 sTempWhereCondition5 = sTempWhereCondition5 & " and (tblcldetailsaudit.oldcmobilenumber<>tblcldetailsaudit.newcmobilenumber)"
 
-                                sTempWhereCondition5 = sTempWhereCondition5 & " and (to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime & "','dd/mm/yyyy') "
-                                sTempWhereCondition5 = sTempWhereCondition5 & " and to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime & "','dd/mm/yyyy') ) "
+                                sTempWhereCondition5 = sTempWhereCondition5 & " and (to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') "
+                                sTempWhereCondition5 = sTempWhereCondition5 & " and to_date(to_char(tblcldetailsaudit.Dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') ) "
                                 sTempWhereCondition5 = sCol1 + sTempWhereCondition5
                             Case 6
                                 sTempSelectQry6 = ""
@@ -263,8 +262,8 @@ Partial Public Class frmSendSMS
                                 sCol6 = sCol6 & " where tblclmast.ncommonclientnumber =tblldclbankdetailsaudit.ncommonclientnumber"
                                 ' This branch takes account types 1, 3, 5 and 7.
                                 sCol6 = sCol6 & " and tblclmast.naccounttype in (1,3,5,7) "
-                                sCol6 = sCol6 & " and (to_date(to_char(tblldclbankdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime & "','dd/mm/yyyy')"
-                                sCol6 = sCol6 & " and to_date(to_char(tblldclbankdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime & "','dd/mm/yyyy') ) "
+                                sCol6 = sCol6 & " and (to_date(to_char(tblldclbankdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy')"
+                                sCol6 = sCol6 & " and to_date(to_char(tblldclbankdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') ) "
                                 sCol6 = sCol6 & " union all  "
                                 ' The bank master is joined twice, as tblmastera for the old
                                 ' values and tblmasterb for the new ones. The join uses both MICR
@@ -288,8 +287,8 @@ Partial Public Class frmSendSMS
                                 sCol6 = sCol6 & " and tblclmast.ncommonclientnumber =tblcdslclbkdetailsaudit.ncommonclientnumber"
                                 ' This branch takes account types 2, 3, 6 and 7.
                                 sCol6 = sCol6 & " and tblclmast.naccounttype in (2,3,6,7)"
-                                sCol6 = sCol6 & " and (to_date(to_char(tblcdslclbkdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime & "','dd/mm/yyyy')"
-                                sCol6 = sCol6 & " and to_date(to_char(tblcdslclbkdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime & "','dd/mm/yyyy') ) "
+                                sCol6 = sCol6 & " and (to_date(to_char(tblcdslclbkdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy')"
+                                sCol6 = sCol6 & " and to_date(to_char(tblcdslclbkdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') ) "
                                 sCol6 = sCol6 & " Union All"
                                 sCol6 = sCol6 & " select tblclmast.NCOMMONCLIENTNUMBER,"
                                 sCol6 = sCol6 & " tblclmast.cclientcode,tblnsdlclbkdetailsaudit.oldcbankname,tblnsdlclbkdetailsaudit.newcbankname,"
@@ -301,8 +300,8 @@ Partial Public Class frmSendSMS
                                 sCol6 = sCol6 & " where tblclmast.ncommonclientnumber =tblnsdlclbkdetailsaudit.ncommonclientnumber"
                                 ' This branch takes account types 4, 5, 6 and 7.
                                 sCol6 = sCol6 & " and tblclmast.naccounttype in (4, 5,6,7)"
-                                sCol6 = sCol6 & " and (to_date(to_char(tblnsdlclbkdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime & "','dd/mm/yyyy')"
-                                sCol6 = sCol6 & " and to_date(to_char(tblnsdlclbkdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime & "','dd/mm/yyyy') ) ) tbltemp"
+                                sCol6 = sCol6 & " and (to_date(to_char(tblnsdlclbkdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & dtFromDate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy')"
+                                sCol6 = sCol6 & " and to_date(to_char(tblnsdlclbkdetailsaudit.Dmoddate, 'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & dtTodate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') ) ) tbltemp"
 
                                 ' The inline view is appended after the base FROM list, so the
                                 ' base tables and tbltemp are listed together as
