@@ -26,10 +26,10 @@ Partial Public Class frmSendSMS
             strQuery = strQuery & vbCrLf & " CS_ASH_TYPE, CS_ASH_ACTN_CDE, CA_ACTN_MSG,   "
             strQuery = strQuery & vbCrLf & " CS_DLVRY_CHNL, CS_DLVRY_CHNL_VALUE  "
             strQuery = strQuery & vbCrLf & " FROM CBS_TBL_TASH_REF_LOG "
-            ' The DateTime values are embedded through their default string conversion, so the
-            ' literal follows the current culture's date format.
-            strQuery = strQuery & vbCrLf & " Where CA_CRT_DT >= '" & dtFromDate.DateTime & "' "
-            strQuery = strQuery & vbCrLf & " And CA_CRT_DT <= '" & dtTodate.DateTime & "' "
+            ' The DateTime values are embedded as invariant-culture ISO text, so the
+            ' literal does not depend on the current culture's date format.
+            strQuery = strQuery & vbCrLf & " Where CA_CRT_DT >= '" & dtFromDate.DateTime.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' "
+            strQuery = strQuery & vbCrLf & " And CA_CRT_DT <= '" & dtTodate.DateTime.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' "
 
             strQuery = strQuery & vbCrLf & "  Order By CA_CRT_DT  "
 
@@ -43,8 +43,14 @@ Partial Public Class frmSendSMS
 
             dtASHREfLogin = ExecuteQuery(strQuery, gProviderName, gDNS, gUserID(0), strErrMsg, GS_LOGIN_USRNAME)
 
-            ' When no rows come back, the DataSource and column setup are left untouched, so
-            ' results from an earlier search stay on screen.
+            If strErrMsg <> "" OrElse dtASHREfLogin Is Nothing Then
+                DevExpress.XtraEditors.XtraMessageBox.Show(strErrMsg)
+                Exit Sub
+            End If
+
+            ' The grid is rebound on every search; column setup below runs only when rows
+            ' come back.
+            grconViewLog.DataSource = dtASHREfLogin.DefaultView
             If dtASHREfLogin.Rows.Count > 0 Then
 
 
