@@ -28,13 +28,13 @@ Partial Public Class frmSendSMS
             lcQuery = lcQuery & "  0 as ""Resend SMS"""
             lcQuery = lcQuery & " FROM tblsmsdetails"
             ' Formatting dsentdate to text and back drops the time of day. Both ends of the range
-            ' are therefore inclusive whole days. The picker dates are joined as text in the
-            ' current culture's form, so they must read as dd/mm/yyyy for Oracle.
-            lcQuery = lcQuery & " where (to_date(to_char(tblsmsdetails.dsentdate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & Me.dtFromDate.DateTime & "','dd/mm/yyyy') "
-            lcQuery = lcQuery & " and to_date(to_char(tblsmsdetails.dsentdate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & Me.dtTodate.DateTime & "','dd/mm/yyyy') ) "
+            ' are therefore inclusive whole days. The picker dates are formatted as dd/mm/yyyy
+            ' text to match the Oracle format.
+            lcQuery = lcQuery & " where (to_date(to_char(tblsmsdetails.dsentdate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & Me.dtFromDate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') "
+            lcQuery = lcQuery & " and to_date(to_char(tblsmsdetails.dsentdate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & Me.dtTodate.DateTime.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') ) "
             lcQuery = lcQuery & " order by tblsmsdetails.dsentdate desc"
             moLogtable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErrstr)
-            ' With no rows, the grid is not rebound, so it keeps showing the previous result.
+            ' With no rows, the grid is cleared so no earlier result stays on screen.
             If moLogtable.Rows.Count > 0 Then
                 Me.grconViewLog.DataSource = moLogtable.DefaultView
                 SetGridFeatures(Me.grvwViewLog)
@@ -72,6 +72,8 @@ Partial Public Class frmSendSMS
                     .Columns(0).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Count
 
                 End With
+            Else
+                Me.grconViewLog.DataSource = Nothing
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
@@ -91,31 +93,31 @@ Partial Public Class frmSendSMS
             lcresponsedata = ""
             Select Case gcSMSProviderID
                 Case "2"
-                    ' Only & is escaped, so the message text cannot split into an extra query
-                    ' parameter; every other character is sent as it is.
-                    lcweburl = gcSmsProviderlink & "?feedid=" & gcFeedid & "&" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=91" & lcphonenumber & "&" & gcTextCaption & "=" & lctextMessage.Replace("&", "%26") & "&sender=" & gcMessagesender
+                    ' The message text is fully escaped, so it cannot split into an extra query
+                    ' parameter or be cut short by reserved characters.
+                    lcweburl = gcSmsProviderlink & "?feedid=" & gcFeedid & "&" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=91" & lcphonenumber & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage) & "&sender=" & gcMessagesender
                 Case "3"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & lctextMessage.Replace("&", "%26") & "&from=" & gcMessagesender
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage) & "&from=" & gcMessagesender
                 Case "4"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & lctextMessage.Replace("&", "%26") & "&from=" & gcMessagesender
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage) & "&from=" & gcMessagesender
                 Case "6"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & lctextMessage.Replace("&", "%26")
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
                 Case "7"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & lctextMessage.Replace("&", "%26")
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
                 Case "9"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=91" & lcphonenumber & "&SenderID=" & gcMessagesender & "&" & gcTextCaption & "=" & lctextMessage.Replace("&", "%26")
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=91" & lcphonenumber & "&SenderID=" & gcMessagesender & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
                 Case "8"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sendercdma=919000000001&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & lctextMessage.Replace("&", "%26")
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sendercdma=919000000001&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
                 ' Cases 5, 10 and 11 are numbers, so the text provider ID is converted to a number
                 ' here; an ID that is not numeric fails that conversion and goes to the Catch.
                 Case 5, 10
                     ' No "?" is added for these providers, so the stored link must already end
                     ' with "?" or another separator before the user ID caption.
-                    lcweburl = gcSMSProviderLink & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&senderid=" & gcMessagesender & "&" & gcTextCaption & "=" & lctextMessage.Replace("&", "%26")
+                    lcweburl = gcSMSProviderLink & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&senderid=" & gcMessagesender & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
                 Case 11
-                    lcweburl = gcSMSProviderLink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&method=SendMessage&" & gcTextCaption & "=" & lctextMessage.Replace("&", "%26")
+                    lcweburl = gcSMSProviderLink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&method=SendMessage&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
                 Case Else
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & lctextMessage.Replace("&", "%26") & "&GSM=" & gcMessagesender & "&CDMA=9000000002"
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage) & "&GSM=" & gcMessagesender & "&CDMA=9000000002"
             End Select
 
             Dim weburl As HttpWebRequest
@@ -125,6 +127,8 @@ Partial Public Class frmSendSMS
             reqHttp = weburl.GetResponse
             sr = New StreamReader(reqHttp.GetResponseStream)
             lcresponsedata = sr.ReadToEnd
+            sr.Close()
+            reqHttp.Close()
             lcreponsevalue = ""
             Dim lnmsgstatus As Integer
             Dim lcmsgstatus As String
@@ -150,7 +154,7 @@ Partial Public Class frmSendSMS
                         Else
                             lcerrMessage = lcresponsedata
                         End If
-                        lcreponsevalue = "Failed. " & lcresponsedata
+                        lcreponsevalue = "Failed. " & lcerrMessage
                         lnmsgstatus = 1
                         lcmsgstatus = 1
                     End If
@@ -296,12 +300,12 @@ Partial Public Class frmSendSMS
                     ElseIf lcresponsedata.Contains("Status=200") Then 'status=200 (for success)
                         lcreponsevalue = "Message Sent Successfully"
                         lnmsgstatus = 200
-                    ElseIf lcresponsedata.Contains("Status>400 or Status<500") Then 'status>400 or <500 (not delivered due to internet connection or any other network problem)
+                    ElseIf System.Text.RegularExpressions.Regex.IsMatch(lcresponsedata, "Status=4\d\d") Then 'status>400 or <500 (not delivered due to internet connection or any other network problem)
                         lcreponsevalue = "Failed. Unable to Connect to Internet"
                         lnmsgstatus = 400
                     Else
-                        lcreponsevalue = "Failed. " & lcresponsedata.Substring(0, 32)
-                        lnmsgstatus = Convert.ToInt32(lcresponsedata)
+                        lcreponsevalue = "Failed. " & lcresponsedata.Substring(0, Math.Min(32, lcresponsedata.Length))
+                        Integer.TryParse(lcresponsedata, lnmsgstatus)
                     End If
             End Select
             Return lcreponsevalue
@@ -331,7 +335,6 @@ Partial Public Class frmSendSMS
                 Return
             End If
             gcSMSProviderID = dttable(0)("nsmsprovider").ToString
-            gcSMSProviderID = "5"
 
             dttable = Nothing
             lcQuery = ""
