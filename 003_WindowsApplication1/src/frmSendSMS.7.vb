@@ -102,6 +102,8 @@ Partial Public Class frmSendSMS
             Dim sr As StreamReader = New StreamReader(response.GetResponseStream())
 
             strResponse = sr.ReadToEnd()
+            sr.Close()
+            response.Close()
 
             Dim msg As String = ""
             Dim Retcode As Integer = 0
@@ -129,7 +131,7 @@ Partial Public Class frmSendSMS
                         Else
                             msgDetail = strResponse
                         End If
-                        msg = DecryptText(2823727) & strResponse
+                        msg = DecryptText(2823727) & msgDetail
                         Retcode = 1
                         sendingStatus = 1
                     End If
@@ -252,10 +254,10 @@ Partial Public Class frmSendSMS
                             msgDetail = strResponse.Substring(0, 50)
                         Else
                             msgDetail = strResponse
-                            msg = DecryptText(2823727) & msgDetail
-                            Retcode = 1
-                            sendingStatus = 1
                         End If
+                        msg = DecryptText(2823727) & msgDetail
+                        Retcode = 1
+                        sendingStatus = 1
                     End If
 
                 Case 11
@@ -290,13 +292,15 @@ Partial Public Class frmSendSMS
                         msg = DecryptText(2824060)
                         Retcode = 400
                     Else
-                        msg = DecryptText(2823727) & strResponse.Substring(0, 32)
+                        msg = DecryptText(2823727) & strResponse.Substring(0, Math.Min(32, strResponse.Length))
                         ' When no marker matches, the whole reply body is taken as the numeric
                         ' return code.
-                        Retcode = Convert.ToInt32(strResponse)
+                        Integer.TryParse(strResponse, Retcode)
                     End If
 
             End Select
+
+            Return msg
 
         Catch ex As Exception
             ' This catches malformed addresses, HTTP errors and parse failures alike, and reports
