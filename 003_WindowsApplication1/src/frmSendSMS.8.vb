@@ -47,10 +47,9 @@ Partial Public Class frmSendSMS
             ' keeps its previous value.
             If v_DT.Rows.Count = 0 Then Exit Sub
             mSMSProvider = v_DT.Rows(0).Item("SMS_PROV_NAME_CHR").ToString
-            mSMSProvider = "Smart Messaging"
             v_DT = Nothing
             v_Query = ""
-            v_Query += "SELECT SMS_PROV_GATEALIAS_CHR,SMS_PROV_GATEUSER_CHR, "
+            v_Query += "SELECT SMS_PROV_NAME_CHR,SMS_PROV_GATEALIAS_CHR,SMS_PROV_GATEUSER_CHR, "
             v_Query += "SMS_PROV_GATEPASS_CHR,SMS_PROV_GATECUSTID_CHR,SMS_PROV_SMSID_CHR,SMS_PROV_BRANCHNAME_CHAR,"
             v_Query += "SMS_PROV_MOBILE_CHAR,SMS_PROV_Entity_CHR FROM TBLSMSPROVS WHERE" + vbCrLf
             v_Query += "SMS_PROV_ACTIVE_CHR = '1' AND SMS_PROV_DEFLT_CHR = '1'" + vbCrLf
@@ -178,16 +177,16 @@ Partial Public Class frmSendSMS
                 Next mintRow
             End With
 
-            ' hh is the 12-hour clock with no AM/PM marker. An existing file with the same name is
+            ' HH is the 24-hour clock. An existing file with the same name is
             ' deleted first.
-            mSMSFile = "MESSAGE" + Format(Now, "dd-MMM-yyyy-hh-mm-ss") + ".txt"
+            mSMSFile = "MESSAGE" + Format(Now, "dd-MMM-yyyy-HH-mm-ss") + ".txt"
             Dim v_file As String
 
             v_file = mstrBOXFolder + "\" + mSMSFile
             If File.Exists(v_file) Then Kill(v_file)
 
             ' Encoding.Default is the system's ANSI code page.
-            Dim sr As New StreamWriter(v_file, False, System.Text.Encoding.Default)
+            Using sr As New StreamWriter(v_file, False, System.Text.Encoding.Default)
 
             For mintColumn = 0 To mintRow - 1
                 mstrFileData = ""
@@ -198,6 +197,7 @@ Partial Public Class frmSendSMS
             ' "end." follows the last message row.
             sr.WriteLine("end.")
             sr.Close()
+            End Using
 
         Catch objException As Exception
             LogError(objException, Me)
@@ -207,7 +207,12 @@ Partial Public Class frmSendSMS
         Try
             ' This runs on every Leave. If the conversion fails, it is logged and mSMSProviderID
             ' keeps its old value.
-            mSMSProviderID = CInt(leSMSProvider.EditValue)
+            Dim v_Row As DataRowView = TryCast(leSMSProvider.Properties.GetDataSourceRowByKeyValue(leSMSProvider.EditValue), DataRowView)
+            If v_Row Is Nothing Then
+                mSMSProviderID = CInt(leSMSProvider.EditValue)
+            Else
+                mSMSProviderID = CInt(v_Row.Item("SMS_PROV_ID_INT"))
+            End If
         Catch objException As Exception
             LogError(objException, Me)
         End Try
