@@ -64,7 +64,7 @@ Partial Public Class frmSendSMS
                             .Add(mymsg.EditMsg(4) & strLoginUser)
                         End With
                         strMessage = GetAuthenticationMessage(AuthenticationConstants.EditPermission, lststrMessage, strUserCode, strUserGroup, arrstrModulePermission(0), 1)
-                        If strMessage.Substring(0, 2) <> "nodisplay" Then
+                        If Not strMessage.StartsWith("nodisplay", StringComparison.OrdinalIgnoreCase) Then
                             Dim msgresult As DialogResult = XtraMessageBox.Show(strMessage.Substring(2), Me.Text, MessageBoxButtons.OK)
                             Exit Sub
                         End If
