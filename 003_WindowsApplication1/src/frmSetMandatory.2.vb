@@ -49,7 +49,7 @@ Public Class FrmSetMandatory
                 If e.RowHandle >= 0 Then
                     ' Option Compare Text makes this comparison ignore case, so "y" is highlighted
                     ' as well.
-                    If moLDViewGrid.Rows(e.RowHandle)("NMANDATORY") = "Y" Then
+                    If grVwLDBackOffice.GetDataRow(e.RowHandle)("NMANDATORY") = "Y" Then
                         e.Appearance.ForeColor = Color.Black
                         e.Appearance.BackColor = Color.Yellow
                     End If
@@ -64,7 +64,7 @@ Public Class FrmSetMandatory
             If moCDSLViewGrid IsNot Nothing Then
 
                 If e.RowHandle >= 0 Then
-                    If moCDSLViewGrid.Rows(e.RowHandle)("NMANDATORY") = "Y" Then
+                    If grVwLDCDSL.GetDataRow(e.RowHandle)("NMANDATORY") = "Y" Then
                         e.Appearance.ForeColor = Color.Black
                         e.Appearance.BackColor = Color.Yellow
                     End If
@@ -122,7 +122,7 @@ Public Class FrmSetMandatory
             If moNSDLViewGrid IsNot Nothing Then
 
                 If e.RowHandle >= 0 Then
-                    If moNSDLViewGrid.Rows(e.RowHandle)("NMANDATORY") = "Y" Then
+                    If grVwLDNSDL.GetDataRow(e.RowHandle)("NMANDATORY") = "Y" Then
                         e.Appearance.ForeColor = Color.Black
                         e.Appearance.BackColor = Color.Yellow
                     End If
@@ -279,15 +279,18 @@ Public Class FrmSetMandatory
                 ' Each transfer is checked before the next one starts. Any failure stops the save
                 ' before the procedure runs, so the server is never asked to apply a partial set.
                 If Ftptransfer(gcLocalOutPutFolder, lcLdresetuser) = False Then
+                    WaitForm.Instance("Loading...", Nothing) = False
                     Exit Sub
                 End If
 
                 If Ftptransfer(gcLocalOutPutFolder, lcCdslresetuser) = False Then
+                    WaitForm.Instance("Loading...", Nothing) = False
                     Exit Sub
                 End If
 
 
                 If Ftptransfer(gcLocalOutPutFolder, lcNsdlresetuser) = False Then
+                    WaitForm.Instance("Loading...", Nothing) = False
                     Exit Sub
                 End If
 
@@ -375,7 +378,8 @@ Public Class FrmSetMandatory
             moLDViewGrid = LD_DataTable(lcQuery,
                                      gcUserId, gcUserPass, gcDataString(0), lcErrorMsg)
 
-            ' A grid is rebound only when its query returns rows.
+            ' Each grid is rebound on every refresh; its columns are set up only when its query
+            ' returns rows.
             If moLDViewGrid.Rows.Count > 0 Then
                 grConLDBackOffice.DataSource = moLDViewGrid.DefaultView
                 grVwLDBackOffice.Columns(1).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
@@ -384,6 +388,8 @@ Public Class FrmSetMandatory
                 ' These widths replace the 377 and 118 set in the designer.
                 grVwLDBackOffice.Columns(0).Width = 379
                 grVwLDBackOffice.Columns(1).Width = 95
+            Else
+                grConLDBackOffice.DataSource = moLDViewGrid.DefaultView
             End If
 
             lcQuery = ""
@@ -408,6 +414,8 @@ Public Class FrmSetMandatory
                 grVwLDCDSL.Columns(1).OptionsColumn.AllowEdit = True
                 grVwLDCDSL.Columns(0).Width = 379
                 grVwLDCDSL.Columns(1).Width = 95
+            Else
+                grConLDCDSL.DataSource = moCDSLViewGrid.DefaultView
             End If
 
             lcQuery = ""
@@ -433,6 +441,8 @@ Public Class FrmSetMandatory
                 grVwLDNSDL.Columns(0).Width = 379
                 grVwLDNSDL.Columns(1).Width = 95
 
+            Else
+                grConLDNSDL.DataSource = moNSDLViewGrid.DefaultView
             End If
 
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Refresh, frmMenu.mnumandatory)
