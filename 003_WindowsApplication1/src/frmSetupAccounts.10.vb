@@ -80,7 +80,9 @@ Partial Public Class frmSetupAccounts
         If leAccountType.Text.ToString.Trim <> "" Then
             ' The account type is taken from the ds_detail column of the selected row. Blank text
             ' keeps the previous value.
-            accountType = leAccountType.GetColumnValue("ds_detail").ToString().Trim()
+            If leAccountType.GetColumnValue("ds_detail") IsNot Nothing Then
+                accountType = leAccountType.GetColumnValue("ds_detail").ToString().Trim()
+            End If
         End If
         ctxtAcPrefix.Focus()
     End Sub
@@ -130,7 +132,7 @@ Partial Public Class frmSetupAccounts
                     ' lbd_misfname unchanged.
                     If grVwldbankdetails.GetRowCellValue(grVwldbankdetails.FocusedRowHandle, "lbd_firmno").ToString().Trim() <> "" Then
 
-                        query = ClsLdmasterdetails.getLdsetupAccount(userId, 11, False, "", "", ConDataBase)
+                        query = ClsLdmasterdetails.getLdsetupAccount(userId, 11, False, "", grVwldbankdetails.GetRowCellValue(grVwldbankdetails.FocusedRowHandle, "lbd_firmno").ToString().Trim(), ConDataBase)
                         res = var.GetRecord(query, ConDataBase)
                         If res.Trim() <> "" Then
                             grVwldbankdetails.SetRowCellValue(grVwldbankdetails.FocusedRowHandle, "lbd_misfname", res)
@@ -156,7 +158,7 @@ Partial Public Class frmSetupAccounts
                 If grVwldbankdetails.RowCount - 1 = grVwldbankdetails.FocusedRowHandle Then
                     Dim twIndex As Integer = grVwldbankdetails.FocusedRowHandle
                     If grVwldbankdetails.GetRowCellValue(twIndex, "lbd_firmno").ToString().Trim() <> "" Then
-                        sender.FocusedView()
+                        grVwldbankdetails.GridControl.Focus()
                         ' The pending edit is committed before the row is marked, so status "1"
                         ' and remark "Add" land on the committed last row.
                         grVwldbankdetails.UpdateCurrentRow()
