@@ -85,7 +85,7 @@ Partial Public Class frmSetupAccounts
                 Dim back As Boolean = False
                 ' Rule for positions 6 to 9 of the PAN.
                 Dim strRulePAN1 As String = "[0-9]{4}"
-                ' Rule for a single capital letter, used for both letter parts.
+                ' Rule for a single capital letter, used for the last letter.
                 Dim strRulePAN2 As String = "[A-Z]{1}"
                 If mstrCheck = "" Then
                     Exit Sub
@@ -106,21 +106,21 @@ Partial Public Class frmSetupAccounts
                     e.Cancel = True
                     Exit Sub
                 End If
-                back = oWindowForChild.Validate(CType(sender, Control), sender.Text.ToString.Substring(0, 5), strRulePAN2, "Invalid PAN Card No.", False)
+                back = oWindowForChild.Validate(CType(sender, Control), sender.Text.ToString.Trim.Substring(0, 5), "[A-Z]{5}", "Invalid PAN Card No.", False)
                 If back = False Then
                     XtraMessageBox.Show("Invalid PAN No., First 5 Digit Should be in Alpha", "Validation")
                     e.Cancel = True
                     sender.Focus()
                     Exit Sub
                 End If
-                back = oWindowForChild.Validate(CType(sender, Control), sender.Text.ToString.Substring(5, 4), strRulePAN1, "Invalid PAN Card No.", False)
+                back = oWindowForChild.Validate(CType(sender, Control), sender.Text.ToString.Trim.Substring(5, 4), strRulePAN1, "Invalid PAN Card No.", False)
                 If back = False Then
                     XtraMessageBox.Show("Invalid PAN No., 6th,7th,8th,9th Digits Should be in Numeric", "Validation")
                     e.Cancel = True
                     sender.Focus()
                     Exit Sub
                 End If
-                back = oWindowForChild.Validate(CType(sender, Control), sender.Text.ToString.Substring(9, 1), strRulePAN2, "Invalid PAN Card No.", False)
+                back = oWindowForChild.Validate(CType(sender, Control), sender.Text.ToString.Trim.Substring(9, 1), strRulePAN2, "Invalid PAN Card No.", False)
                 If back = False Then
                     XtraMessageBox.Show("Invalid PAN No., Last Digit Should be in Alpha", "Validation")
                     e.Cancel = True
