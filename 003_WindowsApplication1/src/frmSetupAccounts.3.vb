@@ -78,7 +78,7 @@ Partial Public Class frmSetupAccounts
 
     Private Sub BrowseSetups() Handles Me._browse
         Try
-            Dim _lFrmCommonBrowse As New FrmCommonBrowse
+            Using _lFrmCommonBrowse As New FrmCommonBrowse
             Dim pccommonQuery As String = c0906fac1c02c6afd0285c0b5a35382b0.getLdsetupAccount(SECUREClientID, 1, False, "", "", SECUREClientLevel)
             With _lFrmCommonBrowse
                 .pcBrowFormCap = Me.Text
@@ -97,6 +97,7 @@ Partial Public Class frmSetupAccounts
                 ' The position is set only after the chosen setup has been loaded.
                 DnFillDisplay.Position = .pnNetPosition
             End With
+            End Using
         Catch ex As Exception
             Call LD_ShowErrorPage(ex, Me)
         End Try
