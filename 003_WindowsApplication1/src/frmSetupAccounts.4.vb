@@ -57,6 +57,7 @@ Partial Public Class frmSetupAccounts
                     ' Each row becomes nine comma-joined fields in this order, for example
                     ' "B01,Name,SB,N01,Town,BR1,M01,R01,7". The whole string is saved to
                     ' Branch_Code.
+                    If strbankids <> "" Then strbankids = strbankids & ","
                     strbankids = strbankids & grVwldbankdetails.GetRowCellValue(i, "BANK_CODE").ToString().Trim & "," &
                         grVwldbankdetails.GetRowCellValue(i, "BANK_NAME").ToString().Trim & "," &
                         grVwldbankdetails.GetRowCellValue(i, "ACCOUNT_TYPE").ToString().Trim & "," &
