@@ -422,7 +422,7 @@ Partial Public Class frmSetupAccounts
                     lcQuery += " FROM ldbo.BANKACCTS@CMLDLINK "
                     ' Single quotes in the bank name are doubled so a name such as one containing
                     ' an apostrophe stays inside the SQL string literal.
-                    lcQuery += " where BANKACCTS.FIBSACCT='" & (Replace(grVwldbankdetails.GetRowCellValue(grVwldbankdetails.FocusedRowHandle, "BankName").ToString().Trim(), "'", "''") & "' ")
+                    lcQuery += " where trim(substr(BANKACCTS.FIBSACCT,1,30))='" & (Replace(grVwldbankdetails.GetRowCellValue(grVwldbankdetails.FocusedRowHandle, "BankName").ToString().Trim(), "'", "''") & "' ")
 
                     lcBankCode = oValidate.GetRecord(lcQuery)
 
