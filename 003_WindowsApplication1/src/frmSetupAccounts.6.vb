@@ -174,6 +174,7 @@ Partial Public Class frmSetupAccounts
         Catch ex As Exception
             ' Any exception raised here, including one from the grid or the service call, is shown
             ' by ShowErrorMessage.
+            WaitForm.Instance("Visible", Nothing) = False
             ShowErrorMessage(ex, Me)
         End Try
     End Sub
