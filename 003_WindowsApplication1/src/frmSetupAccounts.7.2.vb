@@ -247,21 +247,21 @@ Partial Public Class frmSetupAccounts
 
             ' Any failing segment cancels validation and returns focus to the field, so later
             ' segments are not checked.
-            bresult = custvalidation.Validate(sender, sender.Text.ToString.Substring(0, 5), validnumeric, "PAN Validation", False)
+            bresult = custvalidation.Validate(sender, sender.Text.ToString.Trim.Substring(0, 5), validnumeric, "PAN Validation", False)
             If bresult = False Then
                 XtraMessageBox.Show("First 5 digits should be Characters", "ZENSATRO - PAN Validation")
                 e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
-            bresult = custvalidation.Validate(sender, sender.Text.ToString.Substring(5, 4), ValidChars, "PAN Validation", False)
+            bresult = custvalidation.Validate(sender, sender.Text.ToString.Trim.Substring(5, 4), ValidChars, "PAN Validation", False)
             If bresult = False Then
                 XtraMessageBox.Show("Next 4 Characters from Sixth Character should be Numeric", "ZENSATRO - PAN Validation")
                 e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
-            bresult = custvalidation.Validate(sender, sender.Text.ToString.Substring(9, 1), validnumeric, "PAN Validation", False)
+            bresult = custvalidation.Validate(sender, sender.Text.ToString.Trim.Substring(9, 1), validnumeric, "PAN Validation", False)
             If bresult = False Then
                 XtraMessageBox.Show("Last digit should be Characters", "ZENSATRO - PAN Validation")
                 e.Cancel = True
