@@ -57,6 +57,8 @@ Partial Public Class frmSetupAccounts
             End If
         Catch ex As Exception
             LDErrorLogwrite(ex, Me)
+        Finally
+            frmSearch.Dispose()
         End Try
     End Sub
 
@@ -229,7 +231,7 @@ Partial Public Class frmSetupAccounts
             grVwldbankdetails.OptionsMenu.EnableColumnMenu = False
 
 
-            If dts_ld.Rows.Count > 0 Then
+            If dts_ld IsNot Nothing AndAlso dts_ld.Rows.Count > 0 Then
                 LdDatarowvalue(dts_ld.Rows(DnFillDisplay.Position)(0).ToString())
             End If
 
@@ -252,7 +254,7 @@ Partial Public Class frmSetupAccounts
     Private Sub BrMainMenu_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BrMainMenu.ItemClick
         Try
 
-            If e.Item.Name = "New" Then
+            If e.Item.Name = "NewMenu" Then
 
                 RaiseEvent ClickNew()
 
@@ -260,7 +262,7 @@ Partial Public Class frmSetupAccounts
 
                 RaiseEvent ClickAddnewMenu()
 
-            ElseIf e.Item.Name = "Edit" Then
+            ElseIf e.Item.Name = "EditMenu" Then
 
                 RaiseEvent ClickEdit()
 
@@ -268,15 +270,15 @@ Partial Public Class frmSetupAccounts
 
                 RaiseEvent ClickSave()
 
-            ElseIf e.Item.Name = "Cancel" Then
+            ElseIf e.Item.Name = "CancelMenu" Then
 
                 RaiseEvent ClickCancel()
 
-            ElseIf e.Item.Name = "Delete" Then
+            ElseIf e.Item.Name = "DeleteMenu" Then
 
                 RaiseEvent ClickDelete()
 
-            ElseIf e.Item.Name = "Search" Then
+            ElseIf e.Item.Name = "SearchMenu" Then
 
                 RaiseEvent ClickSearch()
 
