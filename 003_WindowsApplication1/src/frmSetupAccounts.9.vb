@@ -46,7 +46,7 @@ Partial Public Class frmSetupAccounts
                     ' them a second time.
                     If .Properties.Columns.Count = 0 Then
                         .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(Conts_banklookup.Cmsno, 30, Conts_banklookup.CmsName))
-                        .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(Conts_banklookup.Cmsno, 10, Conts_banklookup.CmsName))
+                        .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(Conts_banklookup.CmsName, 10, Conts_banklookup.CmsName))
                     End If
                     ' Display and value are both the CMS number, so EditValue and Text hold the
                     ' same string.
@@ -72,7 +72,9 @@ Partial Public Class frmSetupAccounts
                 If dtBank.Rows.Count > 0 Then
                     With leldbankactype
                         .Properties.DataSource = dtBank.DefaultView
-                        .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(Conts_banklookup.acType, 30, Conts_banklookup.acType))
+                        If .Properties.Columns.Count = 0 Then
+                            .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(Conts_banklookup.acType, 30, Conts_banklookup.acType))
+                        End If
                         .Properties.DisplayMember = Conts_banklookup.acType
                         .Properties.ValueMember = Conts_banklookup.acType
                         .Properties.AutoHeight = True
