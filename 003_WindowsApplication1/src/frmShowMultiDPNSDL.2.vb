@@ -100,6 +100,8 @@ Partial Public Class frmShowMultiDPNSDL
 
         Catch exp As Exception
             LogException(exp, Me)
+        Finally
+            objBrowse.Dispose()
         End Try
 
     End Sub
