@@ -75,17 +75,15 @@ Partial Public Class frmShowMultiDPNSDL
         End Sub
 
         ''' <summary>
-        ''' The user is asked before the file check, but nothing happens for any answer unless the
-        ''' file exists on the server path.
+        ''' The user is asked first; the server file, when present, is removed only after the
+        ''' record is deleted.
         ''' </summary>
         Private Sub cmdDeletePrmisson_Click() Handles Me.DeleteClicked
             Dim msgValue As String
             GetFocusedRowDetails()
             msgValue = XtraMessageBox.Show("Are you sure to delete NSDL MULTI DP ?", "Info -" & Text, MessageBoxButtons.YesNoCancel)
-            If CCMMain.CheckFileExists(CCMMain.ServerPath, strFilename) Then
                 If msgValue = vbYes Then
-                    ' The file is removed first, and the procedure then gets the same file name.
-                    Kill(CCMMain.ServerPath & "\" & strFilename)
+                    ' The procedure gets the file name, and the file is removed after it succeeds.
                     Dim arrParams As New ArrayList
                     Dim strMessage As String
                     With arrParams
@@ -104,6 +102,7 @@ Partial Public Class frmShowMultiDPNSDL
                         XtraMessageBox.Show(strMessage.Substring(2), "Info -" & Text, MessageBoxButtons.OK)
                     Else
                         Dim result As DialogResult = XtraMessageBox.Show(strMessage.Substring(2), "Info -" & Text, MessageBoxButtons.OK)
+                        If CCMMain.CheckFileExists(CCMMain.ServerPath, strFilename) Then Kill(CCMMain.ServerPath & "\" & strFilename)
                         strNsdlId = ctxtNsdlBoId.Text.Trim
                         RefreshGrid()
                     End If
@@ -113,7 +112,6 @@ Partial Public Class frmShowMultiDPNSDL
                     ' Cancel deletes nothing and only reloads the grid.
                     RefreshGrid()
                 End If
-            End If
 
         End Sub
 
