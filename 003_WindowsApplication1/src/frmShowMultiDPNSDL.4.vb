@@ -16,6 +16,7 @@ Partial Public Class frmShowMultiDPNSDL
     ''' so a comma or line break inside any text box shifts every later column.
     ''' </summary>
     Private Sub WriteNSDLCSVFile()
+        Dim sw As System.IO.StreamWriter = Nothing
         Try
 
             Dim strWriteDPData As String = ""
@@ -31,7 +32,7 @@ Partial Public Class frmShowMultiDPNSDL
             ' separator. Append is False, so an existing file of that name is replaced.
             ' Encoding.Default is the system ANSI code page, so characters outside it are not kept
             ' as typed.
-            Dim sw As New System.IO.StreamWriter(ImportDataPath & strWriteDPData, False, System.Text.Encoding.Default)
+            sw = New System.IO.StreamWriter(ImportDataPath & strWriteDPData, False, System.Text.Encoding.Default)
             ' This is a class-level field rather than a local, so it is cleared first. Otherwise
             ' text from an earlier call would be prefixed to this record.
             strRecordDPData = ""
@@ -75,7 +76,7 @@ Partial Public Class frmShowMultiDPNSDL
             strRecordDPData &= UsrNSDLDetails1.ctxtnsdlthpan.Text & ","
             ' Both branches write exactly eight columns. Later field positions therefore do not
             ' depend on which branch runs.
-            If UsrNSDLDetails1.ctxtnsdlnomineename.Text.Trim <> "" Then
+            If UsrNSDLDetails1.ctxtnsdlnomineename.Text.Trim = "" Then
                 strRecordDPData &= "NO,"
                 strRecordDPData &= UsrNSDLDetails1.ctxtnsdlnmguardianname.Text & ","
                 strRecordDPData &= ddpGenDOB.Text & "," 'GuardianDOB
@@ -187,6 +188,7 @@ Partial Public Class frmShowMultiDPNSDL
         Catch ex As Exception
             ' The exception is reported but not rethrown, so this method returns normally even
             ' when no record was written.
+            If sw IsNot Nothing Then sw.Close()
             HandleException(ex, Me)
         End Try
     End Sub
