@@ -31,7 +31,7 @@ Partial Public Class frmShowMultiDPNSDL
             lccodefornsdl = lccode
             ' Each single quote is doubled so the code stays inside the SQL string literal; for
             ' example O'B is sent as O''B.
-            lcNsdlQuery = " select a.dpidacno  from CMNNSDLDAT a where a.dpidacno='" & Replace(lccode, "'", "''") & "' "
+            lcNsdlQuery = " select a.*  from CMNNSDLDAT a where a.dpidacno='" & Replace(lccode, "'", "''") & "' "
             ' In database mode "2" the random-number clause is appended before EncryptSql runs, so
             ' the clause becomes part of the encrypted text. Appending anything after encryption
             ' would not join the same statement.
@@ -39,7 +39,7 @@ Partial Public Class frmShowMultiDPNSDL
                 ' Rnd returns a Single from 0 up to, but not including, 1. The value is kept in a
                 ' global so other code can read the same number.
                 GlobalVars.gcRandomNumber = Rnd()
-                lcNsdlQuery += " and c2crndnumfieldname='" & GlobalVars.gcRandomNumber
+                lcNsdlQuery += " and c2crndnumfieldname='" & GlobalVars.gcRandomNumber & "'"
                 ' The statement is logged once before EncryptSql and once after it, so the debug
                 ' log shows both forms.
                 CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Debug, "dd+++ProcessNSDL (encrypt) +++SQU::" + lcNsdlQuery)
