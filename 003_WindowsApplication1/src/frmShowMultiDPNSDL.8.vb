@@ -202,8 +202,8 @@ Public Class frmShowMultiDPNSDL
     End Sub
 
     ''' <summary>
-    ''' Steps run in this order: GenerateFile writes the local file, the user is asked, the file is
-    ''' uploaded and the local copy deleted, and only a Yes registers it through sp_savensdlmultidp.
+    ''' Steps run in this order: GenerateFile writes the local file, the user is asked, and only a
+    ''' Yes uploads the file, deletes the local copy and registers it through sp_savensdlmultidp.
     ''' This handler has no Try of its own. Exceptions from Kill, or from Substring on a result
     ''' shorter than two characters, land in the Catch of brMainMenu_ItemClick, which raised this
     ''' event.
@@ -214,6 +214,7 @@ Public Class frmShowMultiDPNSDL
 
 
         GenerateFile()
+        If mfileNSDLDetails = "" Then Exit Sub
         ' lcAnsSave is a String, so the DialogResult is stored as its number: Yes is 6, No is 7,
         ' Cancel is 2. The comparisons below with vbYes, vbNo and vbCancel match on those numbers.
         ' The file has already been written by this point.
@@ -221,10 +222,12 @@ Public Class frmShowMultiDPNSDL
         ' A failed upload ends the save here and leaves both the file in gcLocalOutPutFolder and
         ' the form in edit mode. The path rebuilt for Kill (folder, backslash, mfileNSDLDetails)
         ' must match the one GenerateFile wrote.
-        If Not Ftptransfer(gcLocalOutPutFolder, mfileNSDLDetails) Then
-            Exit Sub
-        Else
-            Kill(gcLocalOutPutFolder & "\" & mfileNSDLDetails)
+        If lcAnsSave = vbYes Then
+            If Not Ftptransfer(gcLocalOutPutFolder, mfileNSDLDetails) Then
+                Exit Sub
+            Else
+                Kill(gcLocalOutPutFolder & "\" & mfileNSDLDetails)
+            End If
         End If
 
 
@@ -278,7 +281,7 @@ Public Class frmShowMultiDPNSDL
     Private Sub GenerateFile()
 
         Dim lcfile As String
-        Dim objstreamwriter As StreamWriter
+        Dim objstreamwriter As StreamWriter = Nothing
         Try
             lcfile = ""
             ' The pattern ddMMyyHHmmss gives 12 digits, so the name is MultiDPNsdl, then 12
@@ -348,8 +351,8 @@ Public Class frmShowMultiDPNSDL
 
             ' Both branches write exactly eight fields: indicator, name, date of birth, three
             ' address lines, city and pin. Keep them the same length, or every later field moves.
-            If UsrNSDLDetails1.ctxtnsdlnomineename.Text.Trim <> "" Then
-                lcgeneratefile += "N" & "|"
+            If UsrNSDLDetails1.ctxtnsdlnomineename.Text.Trim = "" Then
+                lcgeneratefile += lcnomguarindicator & "|"
 
                 lcgeneratefile += UsrNSDLDetails1.ctxtnsdlnmguardianname.Text & "|"
                 lcgeneratefile += ddpGenDOB.Text & "|"
@@ -360,7 +363,7 @@ Public Class frmShowMultiDPNSDL
                 lcgeneratefile += UsrNSDLDetails1.ctxtnsdlnmguardianpin.Text & "|"
 
             Else
-                lcgeneratefile += lcnomguarindicator & "|"
+                lcgeneratefile += "N" & "|"
                 lcgeneratefile += UsrNSDLDetails1.ctxtnsdlnomineename.Text & "|"
                 lcgeneratefile += ddpGenDOB.Text & "|"
                 lcgeneratefile += UsrNSDLDetails1.ctxtnsdlnomineeaddress1.Text & "|"
@@ -440,7 +443,7 @@ Public Class frmShowMultiDPNSDL
 
             lcgeneratefile += UsrNSDLDetails1.ctxtnsdlshemail.Text & "|"
 
-            lcgeneratefile &= IIf(UsrNSDLDetails1.chknsdlshmobilefamflag.CheckState = CheckState.Checked, "Y", "N") + "|"
+            lcgeneratefile += UsrNSDLDetails1.ctxtnsdlshmobile.Text & "|"
 
             lcgeneratefile &= IIf(UsrNSDLDetails1.chknsdlshreceiveannualrpt.CheckState = CheckState.Checked, "Y", "N") + "|"
 
@@ -474,7 +477,7 @@ Public Class frmShowMultiDPNSDL
 
             lcgeneratefile &= IIf(UsrNSDLDetails1.chknsdlshmobilefamflag.CheckState = CheckState.Checked, "Y", "N") + "|"
 
-            lcgeneratefile &= IIf(UsrNSDLDetails1.chknsdlthsmsflag.CheckState = CheckState.Checked, "Y", "N") + "|"
+            lcgeneratefile &= IIf(UsrNSDLDetails1.chknsdlthmobilefamflag.CheckState = CheckState.Checked, "Y", "N") + "|"
 
             lcgeneratefile &= IIf(UsrNSDLDetails1.chknsdlthemailfamflag.CheckState = CheckState.Checked, "Y", "N") + "|"
 
@@ -499,6 +502,9 @@ Public Class frmShowMultiDPNSDL
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+            mfileNSDLDetails = ""
+        Finally
+            If objstreamwriter IsNot Nothing Then objstreamwriter.Close()
         End Try
     End Sub
 
@@ -789,10 +795,10 @@ Public Class frmShowMultiDPNSDL
                 "         decode(trim(cImp_Values31),'N',tblnsdlmigration.Cimp_Values38,' ') AS ""CNOMINEEPINCODE"", " & _
                 "        decode(trim(Cimp_Values66),'Y',tblnsdlmigration.Cimp_Values68,' ') AS ""CNOMGUARDIANNAME"", " & _
                 "         decode(trim(Cimp_Values66),'Y',tblnsdlmigration.Cimp_Values69,' ') AS ""CNOMGUARDIANADDRESS1"", " & _
-                "         decode(trim(Cimp_Values66),'G',tblnsdlmigration.Cimp_Values70,' ') AS ""CNOMGUARDIANADDRESS2"", " & _
-                "         decode(trim(Cimp_Values66),'G',tblnsdlmigration.Cimp_Values71,' ') AS ""CNOMGUARDIANADDRESS3"", " & _
-                "         decode(trim(Cimp_Values66),'G',tblnsdlmigration.Cimp_Values72,' ') AS ""CNOMGUARDIANADDRESS4"", " & _
-                "         decode(trim(Cimp_Values66),'G',tblnsdlmigration.Cimp_Values73,' ') AS ""CNOMGIARDIANPINCODE"", " & _
+                "         decode(trim(Cimp_Values66),'Y',tblnsdlmigration.Cimp_Values70,' ') AS ""CNOMGUARDIANADDRESS2"", " & _
+                "         decode(trim(Cimp_Values66),'Y',tblnsdlmigration.Cimp_Values71,' ') AS ""CNOMGUARDIANADDRESS3"", " & _
+                "         decode(trim(Cimp_Values66),'Y',tblnsdlmigration.Cimp_Values72,' ') AS ""CNOMGUARDIANADDRESS4"", " & _
+                "         decode(trim(Cimp_Values66),'Y',tblnsdlmigration.Cimp_Values73,' ') AS ""CNOMGIARDIANPINCODE"", " & _
                   "         cImp_Values51 AS ""CRBIREFERENCENO"", " & _
                 "         drbidate as ""DRBIAPPROVALDATE"", " & _
                 "         cImp_Values53 AS ""CSEBIREGISTRATIONNO"", " & _
