@@ -251,6 +251,7 @@ Public Class clsShortCutMenu
         End If
 
         loFrmAddC.Close()
+        loFrmAddC.Dispose()
 
     End Sub
     Private Sub mnuRestoreLayout(sender As Object, e As EventArgs)
@@ -271,7 +272,7 @@ Public Class clsShortCutMenu
     Public Sub SetDefaultRow(ByRef prvCurrentView As DevExpress.XtraGrid.Views.Grid.GridView, pcFieldName As String, pcFieldValue As String)
         Dim lnCount As Integer
         For lnCount = 0 To prvCurrentView.RowCount - 1
-            If prvCurrentView.GetRowCellValue(lnCount, pcFieldName) = pcFieldValue Then
+            If Not IsDBNull(prvCurrentView.GetRowCellValue(lnCount, pcFieldName)) AndAlso prvCurrentView.GetRowCellValue(lnCount, pcFieldName) = pcFieldValue Then
                 If prvCurrentView.OptionsSelection.MultiSelect Then
                     prvCurrentView.SelectRow(lnCount)
                 Else
@@ -396,25 +397,29 @@ Public Class clsShortCutMenu
             lcSqlStatement += " from tblCcmLayout tblCcmLayout "
             lcSqlStatement += " Where nReportcode =" & p_nReportid
             lcSqlStatement += " and cReportname ='" & p_clayoutname.Trim.Replace("'", "''") & "'"
+            lcSqlStatement += " and cOperator = '" & gcUserId.Trim.ToUpper.Replace("'", "''") & "'"
         End If
 
         loLayout = New DataTable
         ' FileMode.Create makes or empties the file before the query runs, so a query with no rows
         ' leaves a zero-length file behind.
         lcFileName = New IO.FileStream(gcLocalOutPutFolder + "\" + lcLayoutName, IO.FileMode.Create)
-        loLayout = LD_DataTable(lcSqlStatement, gcUserId, gcUserPass, gcDataString(0), lcEmsg)
-        IsDefaultLayout = False
-        If loLayout.Rows.Count > 0 Then
-            ' Column 1 is cIsdefault and column 0 the stored layout bytes, matching the SELECT
-            ' order above. Under Option Compare Text, "y" also counts as default.
-            IsDefaultLayout = IIf(loLayout.Rows(0).Item(1) = "Y", True, False)
-            Dim BASE_MESSAGE() As Byte = loLayout.Rows(0).Item(0)
-            lcFileName.Write(BASE_MESSAGE, 0, BASE_MESSAGE.Length)
-        End If
-        ' An empty file turns the return value into "", which is what makes mnuRestoreLayout skip
-        ' raising LoadLayout.
-        If lcFileName.Length = 0 Then lcLayoutName = ""
-        lcFileName.Close()
+        Try
+            loLayout = LD_DataTable(lcSqlStatement, gcUserId, gcUserPass, gcDataString(0), lcEmsg)
+            IsDefaultLayout = False
+            If loLayout.Rows.Count > 0 Then
+                ' Column 1 is cIsdefault and column 0 the stored layout bytes, matching the SELECT
+                ' order above. Under Option Compare Text, "y" also counts as default.
+                IsDefaultLayout = IIf(loLayout.Rows(0).Item(1) = "Y", True, False)
+                Dim BASE_MESSAGE() As Byte = loLayout.Rows(0).Item(0)
+                lcFileName.Write(BASE_MESSAGE, 0, BASE_MESSAGE.Length)
+            End If
+            ' An empty file turns the return value into "", which is what makes mnuRestoreLayout skip
+            ' raising LoadLayout.
+            If lcFileName.Length = 0 Then lcLayoutName = ""
+        Finally
+            lcFileName.Close()
+        End Try
         Return lcLayoutName
     End Function
 
