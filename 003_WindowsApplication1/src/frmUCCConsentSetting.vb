@@ -75,7 +75,7 @@ Public Class frmUCCConsentSetting
     ''' </summary>
     Private Sub chkSelectAL_CheckedChanged(sender As Object, e As EventArgs) Handles chkSelectAL.CheckedChanged
         Try
-            If (grvwConsent.RowCount() = 0) Then
+            If (grvwConsent.RowCount() = 0 AndAlso chkSelectAL.CheckState() = CheckState.Checked) Then
                 Dim result As DialogResult = XtraMessageBox.Show("No Records Found", "Message- " & Me.Text, MessageBoxButtons.OK)
                 Me.chkSelectAL.CheckState = CheckState.Unchecked
             Else
@@ -239,6 +239,7 @@ Public Class frmUCCConsentSetting
                 ' This loads the list only once, even if the handle is created again.
                 If .Properties.DataSource Is Nothing Then
                     strFld_Name += "SELECT f.ucc_cat||'.'|| f.DESCRIPTION UCC_CAT_DESC, f.UCC_CAT UCC_CAT "
+                    strFld_Name += "FROM lcustucccat f "
                     If strGridMode = "Server" Then
                         strRandomValue = CStr(Rnd())
                         strFld_Name = strFld_Name & "--" & strRandomValue
