@@ -48,7 +48,7 @@ Public Class frmUTISuspensionMaster
 
     Private Sub frmUTISuspensionMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = Chr(Keys.Escape) Then
-            mCucat = "R"
+            If mCucat <> "I" And mCucat <> "U" Then mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -94,11 +94,11 @@ Public Class frmUTISuspensionMaster
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
             Dim LnNo As Integer
-            ' Index + 6 skips ":line " so the number after it goes into LnNo. LnNo stays 0 when
+            ' The digits after the first ":line" go into LnNo. LnNo stays 0 when
             ' the trace has no line information.
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Microsoft.VisualBasic.Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    LnNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    LnNo = Microsoft.VisualBasic.Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value)
                 End If
             End If
 
@@ -163,7 +163,7 @@ Public Class frmUTISuspensionMaster
             Dim LnNo As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Microsoft.VisualBasic.Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    LnNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    LnNo = Microsoft.VisualBasic.Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value)
                 End If
             End If
 
@@ -198,7 +198,7 @@ Public Class frmUTISuspensionMaster
             Dim LnNo As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Microsoft.VisualBasic.Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    LnNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    LnNo = Microsoft.VisualBasic.Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value)
                 End If
             End If
 
@@ -231,7 +231,7 @@ Public Class frmUTISuspensionMaster
             Dim LnNo As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Microsoft.VisualBasic.Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    LnNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    LnNo = Microsoft.VisualBasic.Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value)
                 End If
             End If
 
@@ -401,11 +401,12 @@ Public Class frmUTISuspensionMaster
                 moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
                 moLdcommFunc.LD_EnableChange(Me, False)
                 DNFillDisplay.Enabled = True
+                mCucat = "X"
             End If
         ElseIf Ans = vbCancel Then
             moLdcommFunc.LD_EnableChange(Me, True)
             ctxtSuspensionCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
+            If mCucat <> "I" And mCucat <> "U" Then mCucat = "X"
 
         ElseIf Ans = vbNo Then
             mCucat = "X"
@@ -517,7 +518,7 @@ Public Class frmUTISuspensionMaster
         ' Retrieve the current focused row index in the view	    
         Dim nRowHandle As Integer = grVwSuspensionMaster.GetFocusedDataSourceRowIndex
         ' Check whether the current dataRow is selected	
-        If nRowHandle > 0 Then
+        If nRowHandle >= 0 And mCucat <> "I" And mCucat <> "U" Then
             DNFillDisplay.Position = grVwSuspensionMaster.GetFocusedDataSourceRowIndex
             DisplayRecords(moDataTable.Rows(nRowHandle).Item(0).ToString)
         End If
@@ -530,7 +531,7 @@ Public Class frmUTISuspensionMaster
     Private Sub grVwSuspensionMaster_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwSuspensionMaster.FocusedRowChanged
         Dim nRowHandle As Integer
         nRowHandle = grVwSuspensionMaster.GetFocusedDataSourceRowIndex
-        If nRowHandle >= 0 Then
+        If nRowHandle >= 0 And mCucat <> "I" And mCucat <> "U" Then
             DNFillDisplay.Position = nRowHandle
             DisplayRecords(moDataTable.Rows(nRowHandle).Item(0).ToString)
         End If
