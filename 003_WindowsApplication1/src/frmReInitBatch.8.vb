@@ -601,8 +601,6 @@ Public Class frmReInitBatch
             lcResult = DevExpress.XtraEditors.XtraMessageBox.Show("Do You Want To Update", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information)
 
             ' lcResult holds the DialogResult as a string. 6 is DialogResult.Yes and 2 is Cancel.
-            ' Answering No runs neither branch, so cmdRefresh stays disabled until a later Save is
-            ' answered Yes or Cancel.
             If lcResult = 6 Then
 
                 WaitForm.Instance("Saving...", Me) = True
@@ -634,10 +632,11 @@ Public Class frmReInitBatch
                 lcerrstring = LD_ExecProcedure("ZENSATRO.SP_INITBATCH", XmlString, gcUserId, gcUserPass, gcDataString(0), 1)
                 WaitForm.Instance("Loading...", Nothing) = False
 
-                ' On a non-success status the method exits here, which leaves cmdRefresh disabled
-                ' and skips the FTP cleanup and the audit entry.
+                ' On a non-success status the method exits here, which skips the FTP cleanup and
+                ' the audit entry.
                 If lcerrstring.Substring(0, 2) <> "99" Then
                     DevExpress.XtraEditors.XtraMessageBox.Show(lcerrstring.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                    cmdRefresh.Enabled = True
                     Exit Sub
                 Else
                     DevExpress.XtraEditors.XtraMessageBox.Show(lcerrstring.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
@@ -695,6 +694,7 @@ Public Class frmReInitBatch
                 grConNotAvailableForRein.DataSource = Nothing
 
             End If
+            cmdRefresh.Enabled = True
             Call ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Save, frmMenu.mnuInitBatch)
         Catch ex As Exception
             CatchOperations(ex, Me)
