@@ -79,7 +79,9 @@ Public Class frmRelogin
                ps.Arguments = ctxtUser.Text & " " & ctxtPassword.Text & " " & clsMain.gccompidt & " " & clsMain.gcSerName
                Dim proc As Process = New Process()
                proc.EnableRaisingEvents = True
-               Dim iapp As Process = Process.Start(ps)
+               proc.StartInfo = ps
+               proc.Start()
+               proc.Dispose()
 
                ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Add, frmMain.mnuRelogin)
                Me.Close()
@@ -112,8 +114,9 @@ Public Class frmRelogin
             If objSearch.pcSearchRetString <> "" Then
 
                Dim pcSearchStr() As String = Split(objSearch.pcSearchRetString, clsMain.gcHelpDeli, , CompareMethod.Text)
-               sender.Text = pcSearchStr(0)
+               ctxtUser.Text = pcSearchStr(0)
             End If
+            objSearch.Dispose()
          ElseIf e.KeyCode = Keys.F1 Then
             'FOR HELP F1 CLICK
             Select Case (sender.name)
