@@ -308,11 +308,12 @@ Public Class OtherMastersTests
     <InlineData("mIntroducer", "frmIntroducerInfo", "ctxtIntroducerCode", "ctxtIntroducerName", "select cintroducername from tblintroducer where cintroducercode = 'MID'")>
     <InlineData("mnuNorbenoState", "frmNORBENOStateMast", "ctxtStateCode", "ctxtStateName", "select cstatename from tblnorbenostate where cstatecode = 'MID'")>
     <InlineData("mnuPortfolioMaster", "frmPortfolioMaster", "ctxtPortfolioCode", "ctxtPortfolioDesc", "select cportfoliodesc from tblclportfoliomast where cportfoliocode = 'MID'")>
-    Public Sub SaveAnsweredNoThenYesAddsTheRecord(item As String, screenName As String, codeBox As String, descBox As String, stored As String)
+    <InlineData("mnureason", "frmRejReasonMaster", "ntxtReasonCode", "ctxtReasonDescription", "select creason from tblreason where nreasoncode = 43", "43")>
+    Public Sub SaveAnsweredNoThenYesAddsTheRecord(item As String, screenName As String, codeBox As String, descBox As String, stored As String, Optional code As String = "MID")
         Dim opened = Me.Opened(item, screenName)
         Try
             Click(opened.Screen, "Add")
-            Type(opened.Screen, codeBox, "MID")
+            Type(opened.Screen, codeBox, code)
             Type(opened.Screen, descBox, "Medium")
             Assert.Equal({"Do You Want To Save"}, Click(opened.Screen, "Save", answer:=DialogResult.No))
             Assert.Equal(2, Click(opened.Screen, "Save").Count)
