@@ -256,6 +256,9 @@ Public Class TransmitTests
             batch.EditValue = 7D
             OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").PerformClick())
             Assert.True(Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwAvailableForRein").LocateByValue("CCLIENTCODE", "RB1414") >= 0)
+            ' Save answered No leaves the batch as it is and gives Refresh back.
+            Assert.Equal({"Do You Want To Update"}, OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick(), DialogResult.No))
+            Assert.True(Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdRefresh").Enabled)
             Dim saved = OtherMastersTests.Doing(Sub() Member(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdSave").PerformClick())
             Assert.Contains(saved, Function(text) text.Contains("1 Record(s) Re-Initialized Successfully"))
             Assert.Equal(0D, CDec(OtherMastersTests.Rows("select ncdslbatchno from tblclmast where ncommonclientnumber = 1414").Rows(0)(0)))
