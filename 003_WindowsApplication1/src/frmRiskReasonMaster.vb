@@ -268,12 +268,12 @@ Public Class frmRiskReasonMaster
                 .Add(PortalSPNames.RiskReasonCode & ctxtRiskCode.Text.Trim)
                 .Add(PortalSPNames.RiskReasonDesc & ctxtRiskDesc.Text.Trim)
             End With
-            WaitForm.Instance.visible = False
             Dim pcRetvalue As String
             Dim sFetString() As String
             ' Save and delete call the same procedure. The FormState parameter tells the procedure
             ' which action to take.
             pcRetvalue = GetProcDTString(PortalFunctionNames.RiskReasonMasterSaveEdit, [ParamArray], AutoNumPortalHeader, UserId, ConnectionDetails(0), 1)
+            WaitForm.Instance.visible = False
             sFetString = Split(pcRetvalue, ERROR_SEP)
             ' On failure, the first ERROR_SEP segment without its two-character status is shown.
             ' The form then stays as it was.
@@ -363,6 +363,7 @@ Public Class frmRiskReasonMaster
             If rstRiskMaster.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 Call methodControlFill(rstRiskMaster.Rows(0).Item(0).ToString)
+                Call methodFillGrid()
             End If
         End If
     End Sub
@@ -384,8 +385,8 @@ Public Class frmRiskReasonMaster
                 .Add(PortalSPNames.RiskReasonCode & ctxtRiskCode.Text.Trim)
                 .Add(PortalSPNames.RiskReasonDesc & ctxtRiskDesc.Text.Trim)
             End With
-            WaitForm.Instance.visible = False
             pcRetvalue = GetProcDTString(PortalFunctionNames.RiskReasonMasterSaveEdit, [ParamArray], AutoNumPortalHeader, UserId, ConnectionDetails(0), 1)
+            WaitForm.Instance.visible = False
             sFetString = Split(pcRetvalue, ERROR_SEP)
             If Not pcRetvalue.Substring(0, 2) = FMS_BC_NO_ERROR Then
                 XtraMessageBox.Show(sFetString(0).Substring(2), cpModule & Me.Text, MessageBoxButtons.OK)
@@ -399,6 +400,7 @@ Public Class frmRiskReasonMaster
                 Call methodFillGrid()
                 objToolBar.LD_EnableDisableToolBar(brMainMenu, TBR_SAVE)
                 LDcommonFunctions.LD_EnableChange(Me, False)
+                pForm_State = FORM_STATE_VIEW
                 DNFillDisplay.Enabled = True
             End If
         ElseIf intClickedButton = vbNo Then
