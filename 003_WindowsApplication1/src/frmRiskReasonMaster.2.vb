@@ -104,7 +104,7 @@ Public Class frmRiskReasonMaster
             WaitForm.Instance("Loading...", Nothing) = False
             If Regex.IsMatch(Excep.StackTrace, ":line") Then
                 If Val(Regex.Match(Excep.StackTrace, ":line").Index) > 0 Then
-                    liLinTraVal = Excep.StackTrace.Substring(Regex.Match(Excep.StackTrace, ":line").Index + 6)
+                    liLinTraVal = Val(Excep.StackTrace.Substring(Regex.Match(Excep.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & Excep.Message & vbCrLf & "Method : " & System.Reflection.MethodInfo.GetCurrentMethod.Name & vbCrLf & "Line No : " & liLinTraVal, "ZENSATRO Error")
@@ -159,7 +159,7 @@ Public Class frmRiskReasonMaster
         Catch Excep As Exception
             If Regex.IsMatch(Excep.StackTrace, ":line") Then
                 If Val(Regex.Match(Excep.StackTrace, ":line").Index) > 0 Then
-                    liLinTraVal = Excep.StackTrace.Substring(Regex.Match(Excep.StackTrace, ":line").Index + 6)
+                    liLinTraVal = Val(Excep.StackTrace.Substring(Regex.Match(Excep.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & Excep.Message & vbCrLf & "Method : " & System.Reflection.MethodInfo.GetCurrentMethod.Name & vbCrLf & "Line No : " & liLinTraVal, "ZENSATRO Error")
@@ -197,7 +197,7 @@ Public Class frmRiskReasonMaster
         Catch Excep As Exception
             If Regex.IsMatch(Excep.StackTrace, ":line") Then
                 If Val(Regex.Match(Excep.StackTrace, ":line").Index) > 0 Then
-                    liLinTraVal = Excep.StackTrace.Substring(Regex.Match(Excep.StackTrace, ":line").Index + 6)
+                    liLinTraVal = Val(Excep.StackTrace.Substring(Regex.Match(Excep.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & Excep.Message & vbCrLf & "Method : " & System.Reflection.MethodInfo.GetCurrentMethod.Name & vbCrLf & "Line No : " & liLinTraVal, "ZENSATRO Error")
@@ -228,7 +228,7 @@ Public Class frmRiskReasonMaster
         Catch Excep As Exception
             If Regex.IsMatch(Excep.StackTrace, ":line") Then
                 If Val(Regex.Match(Excep.StackTrace, ":line").Index) > 0 Then
-                    liLinTraVal = Excep.StackTrace.Substring(Regex.Match(Excep.StackTrace, ":line").Index + 6)
+                    liLinTraVal = Val(Excep.StackTrace.Substring(Regex.Match(Excep.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & Excep.Message & vbCrLf & "Method : " & System.Reflection.MethodInfo.GetCurrentMethod.Name & vbCrLf & "Line No : " & liLinTraVal, "ZENSATRO Error")
@@ -237,7 +237,7 @@ Public Class frmRiskReasonMaster
 
     Private Sub frmRiskReasonMaster_frmBrowse() Handles Me.frmBrowse
         Dim lcQuery As String
-        Dim lcBrowse As New FrmCommonBrowse
+        Using lcBrowse As New FrmCommonBrowse
         lcQuery = ""
         lcQuery += " Select Trim(tblclriskreasonmast.CRISKREASONCODE) as ""Risk Reason Code"" ,Trim(tblclriskreasonmast.CRISKREASONDESC) as ""Risk Reason Desc"" "
         lcQuery += " from tblclriskreasonmast "
@@ -257,6 +257,7 @@ Public Class frmRiskReasonMaster
             DNFillDisplay.Position = lcBrowse.pnNetPosition
             grVwRiskMaster.FocusedRowHandle = lcBrowse.pnNetPosition
         End If
+        End Using
     End Sub
 
     Private Sub frmRiskReasonMaster_frmDelete() Handles Me.frmDelete
@@ -500,6 +501,8 @@ Public Class frmRiskReasonMaster
 
         Catch Excep As Exception
             CatchOperations(Excep, Me)
+        Finally
+            If guSearch IsNot Nothing Then guSearch.Dispose()
         End Try
     End Sub
 
@@ -537,6 +540,7 @@ Public Class frmRiskReasonMaster
     End Sub
 
     Private Sub grConRiskMaster_Click(sender As Object, e As EventArgs) Handles grConRiskMaster.Click
+        If mCucat = "I" Or mCucat = "U" Then Exit Sub
         Dim lcKeyValue As Integer = grVwRiskMaster.GetFocusedDataSourceRowIndex()
         If lcKeyValue >= 0 Then
             DNFillDisplay.Position = grVwRiskMaster.GetFocusedDataSourceRowIndex()
@@ -549,6 +553,7 @@ Public Class frmRiskReasonMaster
     ''' filter row. Otherwise it indexes moDataTable directly.
     ''' </summary>
     Private Sub grVwRiskMaster_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwRiskMaster.FocusedRowChanged
+        If mCucat = "I" Or mCucat = "U" Then Exit Sub
         Dim lcKeyValue As Integer = grVwRiskMaster.GetFocusedDataSourceRowIndex()
         If lcKeyValue >= 0 Then
             DNFillDisplay.Position = lcKeyValue
