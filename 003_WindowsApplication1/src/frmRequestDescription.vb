@@ -29,11 +29,13 @@ Public Class frmRequestDescription
  
     Private Sub SaveDescription() Handles Me.frm_Save
         Try
+            grVwRequestDesc.PostEditor()
+            grVwRequestDesc.UpdateCurrentRow()
             grVwRequestDesc.FocusedRowHandle = 0
             Dim intReturn As Integer
             srPCR_Desc = ""
             srDescription = ""
-            For n As Integer = 0 To grVwRequestDesc.RowCount - 1
+            For n As Integer = 0 To dtDisc.Rows.Count - 1
                 If dtDisc.Rows(n).Item("Description").ToString = "Y" Then
                     srPCR_Desc = srPCR_Desc & dtDisc.Rows(n).Item("ID").ToString & "','"
                 Else
