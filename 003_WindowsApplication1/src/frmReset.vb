@@ -334,13 +334,13 @@ Public Class frmReset
             Dim strError As String = ""
 
             ' The second argument picks the list: 1 for back office, 2 for CDSL, 3 for NSDL. The
-            ' table variable is always replaced, but the grid is rebound only when rows come back.
+            ' table variable is always replaced and the grid rebound to it.
             qrystr = cls.getreset(iSysGuid, 1, gArrCompany(16), ResourceReader.RM(2193), giErrorFlag)
 
             ldtblReset = LD_FetchData(qrystr, gbytSecurityKey, psUserName, gstrClientMachineId(0), strError, giErrorFlag)
 
+            grConLDBackOffice.DataSource = ldtblReset.DefaultView
             If ldtblReset.Rows.Count > 0 Then
-                grConLDBackOffice.DataSource = ldtblReset.DefaultView
                 ' Columns are addressed by position: 0 is the caption and 1 is the flag, in the
                 ' designer's column order. These widths replace the designer's.
                 grVwLDBackOffice.Columns(1).UnboundType = DevExpress.Data.UnboundColumnType.[Boolean]
@@ -356,8 +356,8 @@ Public Class frmReset
 
             ldtblDisplayReset = LD_FetchData(qrystr, gbytSecurityKey, psUserName, gstrClientMachineId(0), strError, giErrorFlag)
 
+            grConLDCDSL.DataSource = ldtblDisplayReset.DefaultView
             If ldtblDisplayReset.Rows.Count > 0 Then
-                grConLDCDSL.DataSource = ldtblDisplayReset.DefaultView
                 grVwLDCDSL.Columns(1).UnboundType = DevExpress.Data.UnboundColumnType.[Boolean]
                 grVwLDCDSL.Columns(0).OptionsColumn.AllowEdit = False ' Display Field
                 grVwLDCDSL.Columns(1).OptionsColumn.AllowEdit = True ' Mandatory Field
@@ -371,8 +371,8 @@ Public Class frmReset
 
             nsdltblReset = LD_FetchData(qrystr, gbytSecurityKey, psUserName, gstrClientMachineId(0), strError, giErrorFlag)
 
+            grConLDNSDL.DataSource = nsdltblReset.DefaultView
             If nsdltblReset.Rows.Count > 0 Then
-                grConLDNSDL.DataSource = nsdltblReset.DefaultView
                 grVwLDNSDL.Columns(1).UnboundType = DevExpress.Data.UnboundColumnType.[Boolean]
                 grVwLDNSDL.Columns(0).OptionsColumn.AllowEdit = False ' Display Field
                 grVwLDNSDL.Columns(1).OptionsColumn.AllowEdit = True ' Mandatory Field
