@@ -222,6 +222,7 @@ Public Class frmReset
                         Exit Try
                     Catch ex As Exception
                         CatchOperations(ex, Me)
+                        Exit Sub
                     Finally
                         If lswriter IsNot Nothing Then lswriter.Close()
                         If lswriter1 IsNot Nothing Then lswriter1.Close()
