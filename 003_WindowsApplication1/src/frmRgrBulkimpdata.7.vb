@@ -549,8 +549,9 @@ Public Class frmRgrBulkimpdata
                             lblLoading.Visible = True
                             mThreadcheckFileFormat = New Threading.Thread(AddressOf checkFileFormat)
                             mThreadcheckFileFormat.Start()
+                        Case Else
+                            lblLoading.Visible = False
                     End Select
-                    lblLoading.Visible = False
                 End If
             Else
             End If
@@ -757,7 +758,7 @@ Public Class frmRgrBulkimpdata
             ElseIf e.Item.ImageIndex = 4 Then
             End If
         Catch ex As Exception
-            If Not (mThreadImport.ThreadState = Threading.ThreadState.Aborted OrElse mThreadImport.ThreadState = Threading.ThreadState.Stopped) Then
+            If mThreadImport IsNot Nothing AndAlso Not (mThreadImport.ThreadState = Threading.ThreadState.Aborted OrElse mThreadImport.ThreadState = Threading.ThreadState.Stopped) Then
                 mThreadImport.Abort()
                 mThreadImport = Nothing
             End If
