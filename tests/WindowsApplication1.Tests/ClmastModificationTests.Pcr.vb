@@ -40,6 +40,11 @@ Partial Public Class ClmastModificationTests
             rows().Single(Function(r) CInt(r("RequestNo")) = 132)("Confirm") = "Y"
             Assert.Equal({"Record Updated Sucessfully"}, PcrToolbar(screen, "Save"))
             Assert.Equal("Y", rows().Single(Function(r) CInt(r("RequestNo")) = 132)("Confirm"))
+            ' Filtered down to that request in the grid's auto filter row, its unticked box is saved too.
+            CType(OtherMastersTests.Member(screen, "grVwRequestDesc"), DevExpress.XtraGrid.Views.Grid.GridView).ActiveFilterString = "[RequestNo] = 132"
+            rows().Single(Function(r) CInt(r("RequestNo")) = 132)("Confirm") = "N"
+            Assert.Equal({"Record Updated Sucessfully"}, PcrToolbar(screen, "Save"))
+            Assert.Equal("N", CStr(OtherMastersTests.Rows("select cconfirm from tblclrequestdesc where nrequestno = 132").Rows(0)(0)))
             Assert.Equal({"Do You Want To Exit"}, PcrToolbar(screen, "Exit"))
         Finally
             OtherMastersTests.Leave(request)
