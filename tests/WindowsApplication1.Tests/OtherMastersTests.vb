@@ -309,6 +309,7 @@ Public Class OtherMastersTests
     <InlineData("mnuNorbenoState", "frmNORBENOStateMast", "ctxtStateCode", "ctxtStateName", "select cstatename from tblnorbenostate where cstatecode = 'MID'")>
     <InlineData("mnuPortfolioMaster", "frmPortfolioMaster", "ctxtPortfolioCode", "ctxtPortfolioDesc", "select cportfoliodesc from tblclportfoliomast where cportfoliocode = 'MID'")>
     <InlineData("mnureason", "frmRejReasonMaster", "ntxtReasonCode", "ctxtReasonDescription", "select creason from tblreason where nreasoncode = 43", "43")>
+    <InlineData("mnuRiskReasonMaster", "frmRiskReasonMaster", "ctxtRiskCode", "ctxtRiskDesc", "select criskreasondesc from tblclriskreasonmast where criskreasoncode = 'MID'")>
     Public Sub SaveAnsweredNoThenYesAddsTheRecord(item As String, screenName As String, codeBox As String, descBox As String, stored As String, Optional code As String = "MID")
         Dim opened = Me.Opened(item, screenName)
         Try
