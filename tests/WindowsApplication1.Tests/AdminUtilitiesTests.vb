@@ -855,6 +855,8 @@ Public Class AdminUtilitiesTests
                 Assert.Contains("Mandatory Fields Updated Successfully", AnsweringYes(Sub() link(reset, "hleSave")))
                 LoginTests.Answering(Sub() link(reset, "hleRefresh"))
                 Assert.Equal({0, 1, 1}, {"moLDViewGrid", "moCDSLViewGrid", "moNSDLViewGrid"}.Select(Function(g) fields(reset, g).Rows.Count).ToArray())
+                ' The LD list no longer shows the field it no longer lists.
+                Assert.Equal(0, CType(Member(reset, "grVwLDBackOffice"), DevExpress.XtraGrid.Views.Grid.GridView).RowCount)
             Finally
                 For Each f In menu.MdiChildren
                     f.Dispose()
