@@ -118,9 +118,9 @@ Public Class frmSIPclientDetails
             objBrowse.pcBrowQuery = LcSqlText
             objBrowse.pcBrowseInputString = "nsiprefno"
             objBrowse.ShowDialog(Me)
-            ' If nothing was picked, the browse form is left undisposed and no record is loaded.
-            If objBrowse.pcBrowRetString = String.Empty Then Exit Sub
             objBrowse.Dispose()
+            ' If nothing was picked, no record is loaded.
+            If objBrowse.pcBrowRetString = String.Empty Then Exit Sub
             DisplayRecords(objBrowse.pcBrowRetString)
 
         Catch ex As Exception
