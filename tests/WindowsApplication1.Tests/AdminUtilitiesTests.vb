@@ -747,6 +747,10 @@ Public Class AdminUtilitiesTests
             Assert.Equal("http://127.0.0.1/sms3", listed().Rows(1)("ProviderLink"))
             Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Toolbar(screen, "Delete")))
             Assert.Equal(1, listed().Rows.Count)
+            ' The last one, found with Browse and deleted, leaves the list empty.
+            OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:=CStr(listed().Rows(0)("Provider ID")))
+            Assert.Contains("Record Deleted Successfully", AnsweringYes(Sub() Toolbar(screen, "Delete")))
+            Assert.Equal(0, listed().Rows.Count)
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
