@@ -14,6 +14,11 @@ Partial Public Class ReportsTests
     Public Sub AccountSummaryCountsTheClientsOfTheZoneAndExportsThem()
         Using menu = LoggedInMenu()
             Dim screen = Open(Of WindowsApplication1.frmRptAccountSummary)(menu, "mnuRptAccountSummary")
+            ' The report zone ticked after another zone of the firm still lists its region (a code after a comma kept its space).
+            Assert.Empty(LoginTests.Answering(Sub() Edit(screen, "cboFirmNumber").EditValue = "1"))
+            Dim before = CType(Member(screen, "cboZone"), DevExpress.XtraEditors.CheckedComboBoxEdit).Properties.Items.Select(Function(i) CStr(i.Value)).TakeWhile(Function(c) c <> "RZ1").First()
+            Assert.Empty(LoginTests.Answering(Sub() Edit(screen, "cboZone").EditValue = before & ", RZ1"))
+            Assert.Contains("RR1", CType(CType(Member(screen, "cboRegion"), DevExpress.XtraEditors.CheckedComboBoxEdit).Properties.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("RegionCode"))))
             ' The user ticks firm 1 (its zones, regions, branches and users fill in), the report zone, its region and branch,
             ' and the Zone Wise option, and types the dates.
             Assert.Empty(LoginTests.Answering(Sub()
