@@ -662,6 +662,10 @@ Public Class frmScanSignature
                 lcSQLString &= " SELECT ' ' CSIGNCATEGORY, 0 as NREFERENCENO,' ' as CSIGNATORYNAME,"
                 lcSQLString &= " ' ' as CREFERENCE, ' ' as CSIGNATORYID,0 as CSCAN from dual "
                 ldataset = LD_DataTable(lcSQLString, gcUserId, gcUserPass, gcDataString(0), lcHeader)
+                If Not lcHeader.Trim.Substring(0, 2) = "99" Then
+                    XtraMessageBox.Show(lcHeader.Substring(2).Trim, "ZENSATRO - " + Text, MessageBoxButtons.OK)
+                    Exit Sub
+                End If
                 grConNSDlAuthSign.DataSource = ldataset.DefaultView
                 grViewNSDlAuthSign.OptionsBehavior.Editable = True
             End If
