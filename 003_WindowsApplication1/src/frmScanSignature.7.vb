@@ -113,9 +113,9 @@ Public Class frmScanSignature
     End Sub
 
     ''' <summary>
-    ''' Whenever the control reports a scan has started, the device is stopped and closed.
+    ''' Whenever the control reports a scan has finished, the device is stopped and closed.
     ''' </summary>
-    Private Sub AxImgScan_ScanStarted(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxImgScan.ScanStarted
+    Private Sub AxImgScan_ScanDone(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxImgScan.ScanDone
         Try
             AxImgScan.StopScan()
             AxImgScan.CloseScanner()

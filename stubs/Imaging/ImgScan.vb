@@ -38,6 +38,7 @@ Namespace AxScanLibCtl
         Public Property ShowSetupBeforeScan As Boolean
         Public Property PageCount As Integer
         Public Event ScanStarted As EventHandler
+        Public Event ScanDone As EventHandler
 
         Public Sub New()
             Visible = False
@@ -54,11 +55,13 @@ Namespace AxScanLibCtl
             ' A TIFF page to a new TIFF comes as the device gave it, in its own compression.
             If FileType = ScanLibCtl.FileTypeConstants.TIFF AndAlso PageOption <> ScanLibCtl.PageOptionConstants.AppendPages AndAlso Pages.FormatOf(picked).Equals(ImageFormat.Tiff) Then
                 IO.File.Copy(picked, Image, True)
+                RaiseEvent ScanDone(Me, EventArgs.Empty)
                 Return 0
             End If
             Dim all = If(PageOption = ScanLibCtl.PageOptionConstants.AppendPages, Pages.Read(Image), New List(Of Bitmap))
             all.AddRange(Pages.Read(picked))
             Pages.Write(all, Image, If(FileType = ScanLibCtl.FileTypeConstants.BMP_Bitmap, ImageFormat.Bmp, ImageFormat.Tiff))
+            RaiseEvent ScanDone(Me, EventArgs.Empty)
             Return 0
         End Function
 
