@@ -457,7 +457,7 @@ Partial Class frmScanSignature
             Me.rdgrptypeofrecord.Enabled = False
             Me.rdgrptypeofrecord.Location = New System.Drawing.Point(5, 4)
             Me.rdgrptypeofrecord.Name = "rdgrptypeofrecord"
-            Me.rdgrptypeofrecord.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(0.0!, "Individual"), New DevExpress.XtraEditors.Controls.RadioGroupItem(0.0!, "Non Individual")})
+            Me.rdgrptypeofrecord.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(0.0!, "Individual"), New DevExpress.XtraEditors.Controls.RadioGroupItem(1.0!, "Non Individual")})
             Me.rdgrptypeofrecord.Size = New System.Drawing.Size(389, 29)
             Me.rdgrptypeofrecord.StyleController = Me.StyleController1
             Me.rdgrptypeofrecord.TabIndex = 0
