@@ -56,6 +56,8 @@ Partial Public Class frmScanSignature
                         Dim result As DialogResult = XtraMessageBox.Show("此編號已掃瞄資料,是否刪除後改掃!", "提示" & Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                         If result = DialogResult.Yes Then
                             Kill(Realpath)
+                        Else
+                            Exit Sub
                         End If
                     End If
                     With AxImgScan
@@ -239,6 +241,8 @@ Partial Public Class frmScanSignature
                         Dim result As DialogResult = XtraMessageBox.Show("此編號已掃瞄資料,是否刪除後改掃!", "提示" & Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                         If result = DialogResult.Yes Then
                             Kill(Realpath)
+                        Else
+                            Exit Sub
                         End If
                     End If
                     With AxImgScan
