@@ -118,6 +118,7 @@ Public Class frmSSLDummydisable
         ' and the second overwrites the first.
         Dim filename As String = "dummydisable" & Now.ToString("ddMMyyHHmmss") & ".csv"
         Dim objWriter As New System.IO.StreamWriter(gcLocalOutPutFolder & "\" & filename, False, System.Text.Encoding.Default)
+        Try
         Dim lcstr As String = ""
         For lnLoop As Integer = 0 To grvwColumns.RowCount - 1
             ' Each row becomes one line of the disable flag, control type and column index, each
@@ -131,7 +132,9 @@ Public Class frmSSLDummydisable
         ' written after the rows.
         lcstr = "||||"
         objWriter.WriteLine(lcstr)
-        objWriter.Close()
+        Finally
+            objWriter.Close()
+        End Try
         ' If the upload fails, the procedure is not called; the local file is left in place.
         If Not Ftptransfer(gcLocalOutPutFolder, filename) Then
             Exit Sub
