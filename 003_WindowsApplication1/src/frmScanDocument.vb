@@ -638,6 +638,9 @@ Public Class frmScanDocument
                         Dim lResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(gc_E486, gc_Info)
                         Exit Sub
                     End If
+                Else
+                    Dim lResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(l_bOut, gc_Info)
+                    Exit Sub
                 End If
                 'Unzip main ImageFile
                 Dim lResult1 As Boolean = l_obj.UnZipToDirectory(gc_FILESAVEPATH & gc_Backslash & l_filename, gc_FILESAVEPATH & gc_StartSlash, Archive.OverWrite.Always)
