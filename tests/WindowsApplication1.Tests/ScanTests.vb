@@ -175,7 +175,14 @@ Public Class ScanTests
                 Assert.Equal(0, CInt(grid.GetRowCellValue(grid.FocusedRowHandle, "SCAN")))
                 refresh()
                 Assert.Equal(0, CInt(grid.GetRowCellValue(grid.FocusedRowHandle, "SCAN")))
+
+                ' Rescan of the ticked client deletes its own pages only, not those of a client whose code it begins.
+                IO.File.WriteAllText(docs & "\SCAN012.TIF", "SCAN012")
+                grid.SetRowCellValue(grid.FocusedRowHandle, "SCAN", 1)
+                Picking(page, Sub() f.GetType().GetMethod("btnReset_Click", Any).Invoke(f, {Nothing, EventArgs.Empty}))
+                Assert.True(IO.File.Exists(docs & "\SCAN012.TIF"), "the other client's page kept")
             Finally
+                IO.File.Delete(docs & "\SCAN012.TIF")
                 ReportsTests.Execute("DELETE FROM zensatro.tblcmcldocimages WHERE ncommonclientnumber = 14301")
                 For Each x In menu.MdiChildren
                     x.Dispose()
@@ -330,6 +337,8 @@ Public Class ScanTests
                 If column = "CNSDL" Then
                     Dim signatory = Stored("SELECT csigncategory || ',' || nreferenceno || ',' || csignatoryname FROM zensatro.tblnsdlauthsigndet WHERE ncommonclientnumber = 14303")
                     Assert.Equal("First Holder,1,RAVI DESAI", CStr(signatory(0)))
+                    ' Scanning the client again and answering No to the overwrite question stops there.
+                    Assert.Equal({"Signature already scanned, Overwrite ? "}, OtherMastersTests.Doing(Sub() handler("btnScanSignature_Click", EventArgs.Empty), DialogResult.No))
                 End If
 
                 Dim row = grid.FocusedRowHandle
