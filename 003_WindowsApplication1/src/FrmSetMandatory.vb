@@ -46,10 +46,10 @@ Public Class FrmSetMandatory
             ' Styling can run before Refresh has loaded any data, so a Nothing table is ignored.
             If dtBackOffice IsNot Nothing Then
                 Select Case True
-                    ' Negative row handles, such as the auto-filter row, are skipped. The handle
-                    ' is then used directly as the DataTable row index.
+                    ' Negative row handles, such as the auto-filter row, are skipped. The handle's
+                    ' row is then read through the view.
                     Case e.RowHandle >= 0
-                        Select Case dtBackOffice.Rows(e.RowHandle).Item("MANDATORY")
+                        Select Case grVwLDBackOffice.GetDataRow(e.RowHandle).Item("MANDATORY")
                             Case "Y"
                                 e.Appearance.ForeColor = Color.Black
                                 e.Appearance.BackColor = Color.Yellow
@@ -66,7 +66,7 @@ Public Class FrmSetMandatory
             If dtCDSL IsNot Nothing Then
                 Select Case True
                     Case e.RowHandle >= 0
-                        Select Case dtCDSL.Rows(e.RowHandle).Item("MANDATORY")
+                        Select Case grVwLDCDSL.GetDataRow(e.RowHandle).Item("MANDATORY")
                             Case "Y"
                                 e.Appearance.ForeColor = Color.Black
                                 e.Appearance.BackColor = Color.Yellow
@@ -135,7 +135,7 @@ Public Class FrmSetMandatory
             If dtNSDL IsNot Nothing Then
                 Select Case True
                     Case e.RowHandle >= 0
-                        Select Case dtNSDL.Rows(e.RowHandle).Item("MANDATORY")
+                        Select Case grVwLDNSDL.GetDataRow(e.RowHandle).Item("MANDATORY")
                             Case "Y"
                                 e.Appearance.ForeColor = Color.Black
                                 e.Appearance.BackColor = Color.Yellow
@@ -290,9 +290,9 @@ Public Class FrmSetMandatory
 
                 ' A failed upload stops the save before the audit trail is written. Files already
                 ' written to gstrFilePath stay on disk.
-                If Not FTP_File(gstrFilePath, strPath) Then Exit Sub 'ftp file
-                If Not FTP_File(gstrFilePath, strPath1) Then Exit Sub 'ftp file
-                If Not FTP_File(gstrFilePath, strPath2) Then Exit Sub 'ftp file
+                If Not FTP_File(gstrFilePath, strPath) Then WaitForm.Instance(Me) = False : Exit Sub 'ftp file
+                If Not FTP_File(gstrFilePath, strPath1) Then WaitForm.Instance(Me) = False : Exit Sub 'ftp file
+                If Not FTP_File(gstrFilePath, strPath2) Then WaitForm.Instance(Me) = False : Exit Sub 'ftp file
 
                 Dim arlinsert As New ArrayList
 
@@ -354,8 +354,8 @@ Public Class FrmSetMandatory
             Dim strSQL As String = ObjClsUtility.getreset(gcConn, 1, CStr(gArrParameters(16)), "N", gDBOption)
             Dim ErrMsg As String = ""
             dtBackOffice = oDBEngine.GetDataTable(strSQL, gDBUser, gDBPassword, gDBSources(0), ErrMsg, gDBOption)
-            ' The grid is rebound only when rows come back. An empty result leaves the grid
-            ' showing whatever it was bound to before.
+            ' Each grid is rebound on every refresh; its columns are set up only when rows
+            ' come back.
             If dtBackOffice.Rows.Count > 0 Then
                 grConLDBackOffice.DataSource = dtBackOffice.DefaultView
 
@@ -366,6 +366,8 @@ Public Class FrmSetMandatory
                 grVwLDBackOffice.Columns(1).OptionsColumn.AllowEdit = True
                 grVwLDBackOffice.Columns(0).Width = 379
                 grVwLDBackOffice.Columns(1).Width = 95
+            Else
+                grConLDBackOffice.DataSource = dtBackOffice.DefaultView
             End If
             strSQL = ObjClsUtility.getreset(gcConn, 2, CStr(gArrParameters(16)), "N", gDBOption)
             dtCDSL = oDBEngine.GetDataTable(strSQL, gDBUser, gDBPassword, gDBSources(0), ErrMsg, gDBOption)
@@ -376,6 +378,8 @@ Public Class FrmSetMandatory
                 grVwLDCDSL.Columns(1).OptionsColumn.AllowEdit = True
                 grVwLDCDSL.Columns(0).Width = 379
                 grVwLDCDSL.Columns(1).Width = 95
+            Else
+                grConLDCDSL.DataSource = dtCDSL.DefaultView
             End If
             strSQL = ObjClsUtility.getreset(gcConn, 3, CStr(gArrParameters(16)), "N", gDBOption)
             ErrMsg = String.Empty
@@ -387,6 +391,8 @@ Public Class FrmSetMandatory
                 grVwLDNSDL.Columns(1).OptionsColumn.AllowEdit = True
                 grVwLDNSDL.Columns(0).Width = 379
                 grVwLDNSDL.Columns(1).Width = 95
+            Else
+                grConLDNSDL.DataSource = dtNSDL.DefaultView
             End If
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Refresh, frmMain.mnumandatory)
         Catch ex As Exception
