@@ -1133,6 +1133,22 @@ Public Class AdminUtilitiesTests
                 Dim logged = table("grconViewLog").Select("[Client Code] = 'C0001'").Last()
                 Assert.Equal({"9800000001", "Message Sent Successfully"}, {logged("Mobile No"), logged("Returned Message")})
                 Assert.Contains("C0001", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
+                ' A "#" in the message reaches the gateway with the rest of the text after it.
+                For Each message As DataRow In table("grConMessage").Rows
+                    message("Message") = "Your A/c #1 is opened"
+                Next
+                sent.Clear()
+                Assert.Equal({"SMS Details updated successfully"}, AnsweringYes(Sub() Toolbar(screen, "Send SMS")))
+                Assert.Equal({"9800000001 Your A/c #1 is opened"}, sent)
+                ' Without the default message, a client listed after C0001 whose status has no template is sent nothing,
+                ' not C0001's message.
+                CType(Member(screen, "chkDefaultMessage"), DevExpress.XtraEditors.CheckEdit).Checked = False
+                table("grConMessage").Select("NSMSTYPE = 1").Single()("CCLIENTSTATUS") = "T"
+                table("grconSMSDetail").Select("CSMSTYPE1 <> 'T' AND CCLIENTCODE > 'C0001'").First()("SENDSMS") = 1D
+                CType(Member(screen, "grvwSMSDetail"), DevExpress.XtraGrid.Views.Grid.GridView).Columns("CCLIENTCODE").SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
+                sent.Clear()
+                Assert.Equal({"Message is not selected for sending"}, AnsweringYes(Sub() Toolbar(screen, "Send SMS")))
+                Assert.Equal({"9800000001 Your A/c #1 is opened"}, sent)
             Finally
                 For Each f In menu.MdiChildren
                     f.Dispose()
