@@ -221,7 +221,7 @@ Partial Public Class frmcomrpt
                     fs.Write(abc, 0, abc.Length)
                     fs.Close()
                     Dim xfilename As String = Wk_gpath + "ldccware.png"
-                    xrpt.Watermark.RestoreFromXml(Wk_gpath + "ldccware.png")
+                    xrpt.Watermark.Image = System.Drawing.Image.FromStream(New MemoryStream(abc))
                     If System.IO.File.Exists(xfilename) Then
                         Kill(xfilename)
                     End If
