@@ -534,7 +534,7 @@ Partial Class frmscansignatureNew
         Me.rdgrptypeofrecord.Name = "rdgrptypeofrecord"
         Me.rdgrptypeofrecord.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdgrptypeofrecord.Properties.Appearance.Options.UseFont = True
-        Me.rdgrptypeofrecord.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(0.0!, "&Transmitted Records"), New DevExpress.XtraEditors.Controls.RadioGroupItem(0.0!, "N&on-Transmitted Records")})
+        Me.rdgrptypeofrecord.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(0.0!, "&Transmitted Records"), New DevExpress.XtraEditors.Controls.RadioGroupItem(1.0!, "N&on-Transmitted Records")})
         Me.rdgrptypeofrecord.Size = New System.Drawing.Size(546, 24)
         Me.rdgrptypeofrecord.StyleController = Me.StyleController1
         Me.rdgrptypeofrecord.TabIndex = 133335

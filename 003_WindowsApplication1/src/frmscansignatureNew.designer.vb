@@ -543,7 +543,7 @@ Partial Class frmscansignatureNew
         Me.rdgrptypeofrecord.Name = "rdgrptypeofrecord"
         Me.rdgrptypeofrecord.Properties.Appearance.Font = New System.Drawing.Font("Segoe UI", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdgrptypeofrecord.Properties.Appearance.Options.UseFont = True
-        Me.rdgrptypeofrecord.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(0!, "Old Account"), New DevExpress.XtraEditors.Controls.RadioGroupItem(0!, "New Account")})
+        Me.rdgrptypeofrecord.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(0!, "Old Account"), New DevExpress.XtraEditors.Controls.RadioGroupItem(1!, "New Account")})
         Me.rdgrptypeofrecord.Size = New System.Drawing.Size(377, 24)
         Me.rdgrptypeofrecord.StyleController = Me.StyleController1
         Me.rdgrptypeofrecord.TabIndex = 133335
