@@ -474,10 +474,15 @@ Public Class ClientMasterTests
                 Dim nsdl = Member(Of Control)(screen, "UsrNSDLDetails1")
                 Dim address = Member(Of Control)(nsdl, "ctxtnsdladdress1")
                 Dim mobile = Member(Of Control)(nsdl, "ctxtnsdlmobile")
+                Dim nominee = Member(Of Control)(nsdl, "ctxtnsdlnomineename")
                 Assert.Equal("4 PARK STREET", address.Text)
                 OtherMastersTests.Doing(Sub() Toolbar(screen, "Edit"))
                 address.Text = "9 LAKE ROAD"
                 mobile.Text = "9800000099"
+                nominee.Text = "RAVI SETH"
+                ' No at the prompt sends nothing.
+                Assert.Equal({"Do You Want To Save"}, OtherMastersTests.Doing(Sub() Toolbar(screen, "Save"), DialogResult.No))
+                Assert.Empty(ftp.Received)
                 shown = OtherMastersTests.Doing(Sub() Toolbar(screen, "Save"))
                 Assert.Equal({"Do You Want To Save", "Record of client 10000002 Saved Successfully"}, shown)
                 Assert.Single(ftp.Received)
@@ -485,12 +490,13 @@ Public Class ClientMasterTests
                 OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:="10000002")
                 Assert.Equal("9 LAKE ROAD", address.Text)
                 Assert.Equal("9800000099", mobile.Text)
+                Assert.Equal("RAVI SETH", nominee.Text)
             Finally
                 OtherMastersTests.Doing(Sub() Toolbar(screen, "Exit"))
                 Close(Nothing, menu)
-                ' The account's address and mobile number as seeded, for the next run.
+                ' The account's address, mobile number and nominee as seeded, for the next run.
                 Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
-                    Invoke(Nothing, {"update tblnsdlmigration set cimp_values13 = '4 PARK STREET', cimp_values76 = '9800000002' where cimp_values4 = '10000002'"})
+                    Invoke(Nothing, {"update tblnsdlmigration set cimp_values13 = '4 PARK STREET', cimp_values76 = '9800000002', cimp_values31 = null, cimp_values32 = null where cimp_values4 = '10000002'"})
             End Try
             Assert.False(screen.Visible)
         End Using
