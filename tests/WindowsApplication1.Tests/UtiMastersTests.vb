@@ -76,6 +76,24 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
+    ''' <summary>Cancel at the suspension master's save prompt keeps the new record open, and saving it again adds it.</summary>
+    <Fact>
+    Public Sub SuspensionSavedAgainAfterCancelIsAdded()
+        Dim opened = Masters.Opened("mnuUTISuspensionMaster", "frmUTISuspensionMaster")
+        Dim screen = opened.Screen
+        Try
+            Masters.Click(screen, "Add")
+            Masters.Type(screen, "ctxtSuspensionCode", "13")
+            Masters.Type(screen, "ctxtReason", "Lost certificate")
+            Assert.Equal({"Do You Want To Save"}, Masters.Click(screen, "Save", DialogResult.Cancel))
+            Assert.Equal({"Do You Want To Save", "Record Saved Successfully"}, Masters.Click(screen, "Save"))
+            Assert.Equal(1, Masters.Rows("select 1 from tblutisuspension where csuspensioncode = '13'").Rows.Count)
+        Finally
+            Masters.Leave(opened)
+            Execute("delete from tblutisuspension where csuspensioncode = '13'")
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the UTI state master adds, finds and deletes a state through the service's host.</summary>
     <Fact>
     Public Sub BranchLoginSavesFindsAndDeletesThroughTheService()
