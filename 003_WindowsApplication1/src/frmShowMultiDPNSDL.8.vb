@@ -124,6 +124,8 @@ Public Class frmShowMultiDPNSDL
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            loPickList.Dispose()
         End Try
 
     End Sub
