@@ -146,7 +146,7 @@ Partial Public Class frmShowMultiDPNSDL
             strRecordDPData &= strAuthSignCode & ","
             strRecordDPData &= ",,"
             strRecordDPData &= UsrNSDLDetails1.ctxtnsdlshemail.Text & ","
-            strRecordDPData &= IIf(UsrNSDLDetails1.chknsdlshmobilefamflag.CheckState = CheckState.Checked, "Y", "N") + ","
+            strRecordDPData &= UsrNSDLDetails1.ctxtnsdlshmobile.Text & ","
             strRecordDPData &= IIf(UsrNSDLDetails1.chknsdlshreceiveannualrpt.CheckState = CheckState.Checked, "Y", "N") + ","
             strRecordDPData &= IIf(UsrNSDLDetails1.chknsdlshsmsflag.CheckState = CheckState.Checked, "Y", "N") + ","
             strRecordDPData &= ","
@@ -166,7 +166,7 @@ Partial Public Class frmShowMultiDPNSDL
             strRecordDPData &= IIf(UsrNSDLDetails1.chkNSDLMobFamFlag.CheckState = CheckState.Checked, "Y", "N") + ","
             strRecordDPData &= IIf(UsrNSDLDetails1.chknsdlshemailfamflag.CheckState = CheckState.Checked, "Y", "N") + "," 'ShEmailFamFlg
             strRecordDPData &= IIf(UsrNSDLDetails1.chknsdlshmobilefamflag.CheckState = CheckState.Checked, "Y", "N") + "," 'ShMobFamFlg
-            strRecordDPData &= IIf(UsrNSDLDetails1.chknsdlthsmsflag.CheckState = CheckState.Checked, "Y", "N") + ","
+            strRecordDPData &= IIf(UsrNSDLDetails1.chknsdlthmobilefamflag.CheckState = CheckState.Checked, "Y", "N") + ","
             strRecordDPData &= IIf(UsrNSDLDetails1.chknsdlthemailfamflag.CheckState = CheckState.Checked, "Y", "N") + "," 'THEmailFamFlg
             strRecordDPData &= IIf(UsrNSDLDetails1.chknsdlsaral.CheckState = CheckState.Checked, "Y", "N") + "," 'SARAL
             strRecordDPData &= IIf(UsrNSDLDetails1.Chknsdlproofaddsub.CheckState = CheckState.Checked, "Y", "N") + "," 'ProofAddSub
