@@ -14,7 +14,7 @@ Partial Public Class frmSetupAccounts
 
     Private Sub frmSetupAccounts_frmBrowse() Handles Me.frmBrowse
         Try
-            Dim lFrom As FrmCommonBrowse = New FrmCommonBrowse()
+            Using lFrom As FrmCommonBrowse = New FrmCommonBrowse()
             Dim lcQuery As String = ""
 
             ' The hints ask Oracle for full scans of all four tables. All four are read through
@@ -77,6 +77,7 @@ Partial Public Class frmSetupAccounts
                 ' selected record.
                 DnFillDisplay.Position = .pnNetPosition
             End With
+            End Using
 
         Catch ex As Exception
             CatchOperations(ex, Me)
