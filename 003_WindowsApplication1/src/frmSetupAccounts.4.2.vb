@@ -181,6 +181,8 @@ Partial Public Class frmSetupAccounts
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            loShowSearch.Dispose()
         End Try
     End Sub
 #End Region
