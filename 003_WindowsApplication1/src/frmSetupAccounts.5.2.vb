@@ -68,7 +68,7 @@ Partial Public Class frmSetupAccounts
             TabMain.SelectedTabPageIndex = 1
             grVwldbankdetails.OptionsMenu.EnableColumnMenu = False
             ' With no accounts, nothing is displayed and the fields stay blank.
-            If moDatatable.Rows.Count > 0 Then
+            If moDatatable IsNot Nothing AndAlso moDatatable.Rows.Count > 0 Then
                 DisplayRecords(moDatatable.Rows(DnFillDisplay.Position).Item(0).ToString)
             End If
             With leAccountType.Properties
