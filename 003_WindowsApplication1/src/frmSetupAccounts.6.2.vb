@@ -383,7 +383,9 @@ Partial Public Class frmSetupAccounts
         If leAccountType.Text.ToString().Trim() <> "" Then
             ' The group code is read from the CACCOUNTGROUP column of the selected row; a blank
             ' selection keeps the previous mcGroupCode.
-            mcGroupCode = leAccountType.GetColumnValue("CACCOUNTGROUP").ToString().Trim()
+            If leAccountType.GetColumnValue("CACCOUNTGROUP") IsNot Nothing Then
+                mcGroupCode = leAccountType.GetColumnValue("CACCOUNTGROUP").ToString().Trim()
+            End If
         End If
         ' Focus moves to the prefix field even when no type is chosen, and validation is never
         ' cancelled.
