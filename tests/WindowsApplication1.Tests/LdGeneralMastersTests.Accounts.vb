@@ -22,6 +22,8 @@ Partial Public Class LdGeneralMastersTests
     Public Sub SetupAccountsAddsAnAccountWithTwoBanksForTwoFirmsFindsChangesAndDeletesIt()
         Dim menu = LoggedInMenu()
         Dim item As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuSetupAccounts", Any).GetValue(menu)
+        ' A bank whose name is longer than the 30 characters that the bank grid's list shows.
+        ReportsTests.Execute("insert into zensatro.bankaccts (fibsacct, oowncode, firmnumber) values ('STATE BANK OF INDIA CAPITAL MARKETS BRANCH', 'B09', '1')")
         Try
             Dim shown As List(Of String) = Nothing
             Dim screen = Opened(menu, item, "frmSetupAccounts", shown)
@@ -46,6 +48,9 @@ Partial Public Class LdGeneralMastersTests
             Assert.Empty(Handle(screen, "ctxtldbankacno_Validating", "OK", Field(screen, "ctxtldbankacno"), New System.ComponentModel.CancelEventArgs()))
             Dim banks As DevExpress.XtraGrid.Views.Grid.GridView = Field(screen, "grVwldbankdetails")
             Assert.Empty(Handle(screen, "grVwldbankdetails_KeyDown", "OK", banks, New KeyEventArgs(Keys.Enter)))
+            ' Picked by the 30 characters its list shows, the long-named bank gets its code too.
+            Replying("OK", Sub() banks.SetRowCellValue(1, "BankName", "STATE BANK OF INDIA CAPITAL MA"))
+            Assert.Equal("B09", banks.GetRowCellValue(1, "BankCode"))
             Replying("OK", Sub()
                                banks.SetRowCellValue(1, "BankName", "AXIS")
                                banks.SetRowCellValue(1, "A/C No.", "91702000")
@@ -108,6 +113,7 @@ Partial Public Class LdGeneralMastersTests
             Assert.Contains(press("Delete", "Yes"), Function(m) m.EndsWith(": Account Deleted Successfully"))
             Assert.Empty(CType(CType(Field(screen, "DnFillDisplay"), Object).DataSource, DataTable).Select("oowncode = 'SUSP01'"))
         Finally
+            ReportsTests.Execute("delete from zensatro.bankaccts where oowncode = 'B09'")
             For Each f In menu.MdiChildren
                 f.Dispose()
             Next
