@@ -356,8 +356,8 @@ Public Class FrmSetMandatory
             dtBackOffice = oDBEngine.GetDataTable(strSQL, gDBUser, gDBPassword, gDBSources(0), ErrMsg, gDBOption)
             ' Each grid is rebound on every refresh; its columns are set up only when rows
             ' come back.
+            grConLDBackOffice.DataSource = dtBackOffice.DefaultView
             If dtBackOffice.Rows.Count > 0 Then
-                grConLDBackOffice.DataSource = dtBackOffice.DefaultView
 
                 ' Column 1 is the MANDATORY check column and the only editable one. Column 0, the
                 ' caption, is read-only.
@@ -366,33 +366,27 @@ Public Class FrmSetMandatory
                 grVwLDBackOffice.Columns(1).OptionsColumn.AllowEdit = True
                 grVwLDBackOffice.Columns(0).Width = 379
                 grVwLDBackOffice.Columns(1).Width = 95
-            Else
-                grConLDBackOffice.DataSource = dtBackOffice.DefaultView
             End If
             strSQL = ObjClsUtility.getreset(gcConn, 2, CStr(gArrParameters(16)), "N", gDBOption)
             dtCDSL = oDBEngine.GetDataTable(strSQL, gDBUser, gDBPassword, gDBSources(0), ErrMsg, gDBOption)
+            grConLDCDSL.DataSource = dtCDSL.DefaultView
             If dtCDSL.Rows.Count > 0 Then
-                grConLDCDSL.DataSource = dtCDSL.DefaultView
                 grVwLDCDSL.Columns(1).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
                 grVwLDCDSL.Columns(0).OptionsColumn.AllowEdit = False
                 grVwLDCDSL.Columns(1).OptionsColumn.AllowEdit = True
                 grVwLDCDSL.Columns(0).Width = 379
                 grVwLDCDSL.Columns(1).Width = 95
-            Else
-                grConLDCDSL.DataSource = dtCDSL.DefaultView
             End If
             strSQL = ObjClsUtility.getreset(gcConn, 3, CStr(gArrParameters(16)), "N", gDBOption)
             ErrMsg = String.Empty
             dtNSDL = oDBEngine.GetDataTable(strSQL, gDBUser, gDBPassword, gDBSources(0), ErrMsg, gDBOption)
+            grConLDNSDL.DataSource = dtNSDL.DefaultView
             If dtNSDL.Rows.Count > 0 Then
-                grConLDNSDL.DataSource = dtNSDL.DefaultView
                 grVwLDNSDL.Columns(1).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
                 grVwLDNSDL.Columns(0).OptionsColumn.AllowEdit = False
                 grVwLDNSDL.Columns(1).OptionsColumn.AllowEdit = True
                 grVwLDNSDL.Columns(0).Width = 379
                 grVwLDNSDL.Columns(1).Width = 95
-            Else
-                grConLDNSDL.DataSource = dtNSDL.DefaultView
             End If
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Refresh, frmMain.mnumandatory)
         Catch ex As Exception

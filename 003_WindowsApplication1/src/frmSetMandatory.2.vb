@@ -380,16 +380,14 @@ Public Class FrmSetMandatory
 
             ' Each grid is rebound on every refresh; its columns are set up only when its query
             ' returns rows.
+            grConLDBackOffice.DataSource = moLDViewGrid.DefaultView
             If moLDViewGrid.Rows.Count > 0 Then
-                grConLDBackOffice.DataSource = moLDViewGrid.DefaultView
                 grVwLDBackOffice.Columns(1).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
                 grVwLDBackOffice.Columns(0).OptionsColumn.AllowEdit = False
                 grVwLDBackOffice.Columns(1).OptionsColumn.AllowEdit = True
                 ' These widths replace the 377 and 118 set in the designer.
                 grVwLDBackOffice.Columns(0).Width = 379
                 grVwLDBackOffice.Columns(1).Width = 95
-            Else
-                grConLDBackOffice.DataSource = moLDViewGrid.DefaultView
             End If
 
             lcQuery = ""
@@ -407,15 +405,13 @@ Public Class FrmSetMandatory
             moCDSLViewGrid = LD_DataTable(lcQuery,
                            gcUserId, gcUserPass, gcDataString(0), lcErrorMsg)
 
+            grConLDCDSL.DataSource = moCDSLViewGrid.DefaultView
             If moCDSLViewGrid.Rows.Count > 0 Then
-                grConLDCDSL.DataSource = moCDSLViewGrid.DefaultView
                 grVwLDCDSL.Columns(1).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
                 grVwLDCDSL.Columns(0).OptionsColumn.AllowEdit = False
                 grVwLDCDSL.Columns(1).OptionsColumn.AllowEdit = True
                 grVwLDCDSL.Columns(0).Width = 379
                 grVwLDCDSL.Columns(1).Width = 95
-            Else
-                grConLDCDSL.DataSource = moCDSLViewGrid.DefaultView
             End If
 
             lcQuery = ""
@@ -433,16 +429,13 @@ Public Class FrmSetMandatory
             lcErrorMsg = String.Empty
             moNSDLViewGrid = LD_DataTable(lcQuery,
                            gcUserId, gcUserPass, gcDataString(0), lcErrorMsg)
+            grConLDNSDL.DataSource = moNSDLViewGrid.DefaultView
             If moNSDLViewGrid.Rows.Count > 0 Then
-                grConLDNSDL.DataSource = moNSDLViewGrid.DefaultView
                 grVwLDNSDL.Columns(1).UnboundType = DevExpress.Data.UnboundColumnType.Boolean
                 grVwLDNSDL.Columns(0).OptionsColumn.AllowEdit = False
                 grVwLDNSDL.Columns(1).OptionsColumn.AllowEdit = True
                 grVwLDNSDL.Columns(0).Width = 379
                 grVwLDNSDL.Columns(1).Width = 95
-
-            Else
-                grConLDNSDL.DataSource = moNSDLViewGrid.DefaultView
             End If
 
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Refresh, frmMenu.mnumandatory)
