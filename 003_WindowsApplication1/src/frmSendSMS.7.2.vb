@@ -91,33 +91,34 @@ Partial Public Class frmSendSMS
             Dim lcresponsedata As String
             lcweburl = ""
             lcresponsedata = ""
+            Dim lcEncodedMessage As String = Uri.EscapeDataString(lctextMessage)
             Select Case gcSMSProviderID
                 Case "2"
                     ' The message text is fully escaped, so it cannot split into an extra query
                     ' parameter or be cut short by reserved characters.
-                    lcweburl = gcSmsProviderlink & "?feedid=" & gcFeedid & "&" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=91" & lcphonenumber & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage) & "&sender=" & gcMessagesender
+                    lcweburl = gcSmsProviderlink & "?feedid=" & gcFeedid & "&" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=91" & lcphonenumber & "&" & gcTextCaption & "=" & lcEncodedMessage & "&sender=" & gcMessagesender
                 Case "3"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage) & "&from=" & gcMessagesender
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & lcEncodedMessage & "&from=" & gcMessagesender
                 Case "4"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage) & "&from=" & gcMessagesender
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & lcEncodedMessage & "&from=" & gcMessagesender
                 Case "6"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & lcEncodedMessage
                 Case "7"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & lcEncodedMessage
                 Case "9"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=91" & lcphonenumber & "&SenderID=" & gcMessagesender & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=91" & lcphonenumber & "&SenderID=" & gcMessagesender & "&" & gcTextCaption & "=" & lcEncodedMessage
                 Case "8"
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sendercdma=919000000001&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&sendercdma=919000000001&sender=" & gcMessagesender & "&" & gcTextCaption & "=" & lcEncodedMessage
                 ' Cases 5, 10 and 11 are numbers, so the text provider ID is converted to a number
                 ' here; an ID that is not numeric fails that conversion and goes to the Catch.
                 Case 5, 10
                     ' No "?" is added for these providers, so the stored link must already end
                     ' with "?" or another separator before the user ID caption.
-                    lcweburl = gcSMSProviderLink & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&senderid=" & gcMessagesender & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
+                    lcweburl = gcSMSProviderLink & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&senderid=" & gcMessagesender & "&" & gcTextCaption & "=" & lcEncodedMessage
                 Case 11
-                    lcweburl = gcSMSProviderLink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&method=SendMessage&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage)
+                    lcweburl = gcSMSProviderLink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&method=SendMessage&" & gcTextCaption & "=" & lcEncodedMessage
                 Case Else
-                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & Uri.EscapeDataString(lctextMessage) & "&GSM=" & gcMessagesender & "&CDMA=9000000002"
+                    lcweburl = gcSmsProviderlink & "?" & gcsmsuseridcaption & "=" & gcsmsuserid & "&" & gcsmsuserpwdcaption & "=" & gcsmsuserpwd & "&" & gcPhoneCaption & "=" & lcphonenumber & "&" & gcTextCaption & "=" & lcEncodedMessage & "&GSM=" & gcMessagesender & "&CDMA=9000000002"
             End Select
 
             Dim weburl As HttpWebRequest
