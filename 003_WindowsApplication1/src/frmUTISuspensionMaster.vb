@@ -40,7 +40,7 @@ Public Class frmUTISuspensionMaster
     ''' Escape always goes through CancelData and its confirmation, whatever the current action.
     ''' </summary>
     Private Sub frmUTISuspensionMaster_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(Keys.Escape) Then
+        If e.KeyChar = Chr(Keys.Escape) AndAlso gcAction <> CCMConst.gkActionAdd AndAlso gcAction <> CCMConst.gkActionEdit Then
             gcAction = gkActionNone
             RaiseEvent LD_CancelClicked()
         End If
@@ -103,12 +103,13 @@ Public Class frmUTISuspensionMaster
             Next
             WaitForm.Instance(gcWaitFormCaption, Nothing) = False
         Catch ex As Exception
-            ' The text starting six characters after the gcVal match in the stack trace is
-            ' converted to the Integer line number. It stays 0 when there is no match or the match
+            WaitForm.Instance(gcWaitFormCaption, Nothing) = False
+            ' The leading number of the text starting six characters after the gcVal match in the
+            ' stack trace is converted to the Integer line number. It stays 0 when there is no match or the match
             ' is at index 0. The one-second timeout bounds how long the match can run.
             If Regex.IsMatch(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    tot_loading = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    tot_loading = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Message: " & ex.Message & vbCrLf & "Method Name:" & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "LineNoAt:" & tot_loading, gcMessageHead)
@@ -152,6 +153,7 @@ Public Class frmUTISuspensionMaster
     ''' is negative when no data row is focused.
     ''' </summary>
     Private Sub grConSuspensionMaster_Click(sender As Object, e As System.EventArgs) Handles grConSuspensionMaster.Click
+        If gcAction = CCMConst.gkActionAdd Or gcAction = CCMConst.gkActionEdit Then Exit Sub
         Dim lnRow As Integer = grVwSuspensionMaster.GetFocusedDataSourceRowIndex
         If lnRow >= 0 Then
             DNFillDisplay.Position = grVwSuspensionMaster.GetFocusedDataSourceRowIndex
@@ -160,6 +162,7 @@ Public Class frmUTISuspensionMaster
     End Sub
 
     Private Sub grVwSuspensionMaster_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwSuspensionMaster.FocusedRowChanged
+        If gcAction = CCMConst.gkActionAdd Or gcAction = CCMConst.gkActionEdit Then Exit Sub
         Dim lnRow As Integer = grVwSuspensionMaster.GetFocusedDataSourceRowIndex
         If lnRow >= 0 Then
             DNFillDisplay.Position = lnRow
@@ -257,7 +260,7 @@ Public Class frmUTISuspensionMaster
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    tot_loading = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    tot_loading = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Message: " & ex.Message & vbCrLf & "Method Name:" & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "LineNoAt:" & tot_loading, gcMessageHead)
@@ -295,7 +298,7 @@ Public Class frmUTISuspensionMaster
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    tot_loading = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    tot_loading = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Message: " & ex.Message & vbCrLf & "Method Name:" & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "LineNoAt:" & tot_loading, gcMessageHead)
@@ -326,7 +329,7 @@ Public Class frmUTISuspensionMaster
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    tot_loading = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    tot_loading = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, gcVal, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Message: " & ex.Message & vbCrLf & "Method Name:" & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "LineNoAt:" & tot_loading, gcMessageHead)
@@ -343,7 +346,7 @@ Public Class frmUTISuspensionMaster
     ''' filtered.
     ''' </summary>
     Private Sub BrowseForm() Handles Me.LD_SearchClicked
-        Dim objBrowseHelp As New FrmCommonBrowse
+        Using objBrowseHelp As New FrmCommonBrowse
         Dim gcSearchString As String = ""
         gcSearchString = gcSearchString & "SELECT CSUSPENSIONCODE,CREASON"
         gcSearchString = gcSearchString & " FROM CCMS_SUSPENSION_MASTER"
@@ -360,6 +363,7 @@ Public Class frmUTISuspensionMaster
         DisplayData(objBrowseHelp.pcBrowRetString)
         DNFillDisplay.Position = CInt(objBrowseHelp.pnNetPosition)
         grVwSuspensionMaster.FocusedRowHandle = CInt(objBrowseHelp.pnNetPosition)
+        End Using
     End Sub
 
     Private Event LD_DeleteClicked()
@@ -525,13 +529,13 @@ Public Class frmUTISuspensionMaster
                     goToolBar.LD_EnableDisableToolBar(brMainMenu, CCMConst.mccbtnSave)
                     goCommonFunctions.LD_EnableChange(Me, False)
                     DNFillDisplay.Enabled = True
+                    gcAction = gkActionNone
                 End If
             Case vbNo
                 goCommonFunctions.LD_EnableChange(Me, True)
                 ' In Edit the code editor stays disabled, so the key of an existing record cannot
                 ' be changed.
                 ctxtSuspensionCode.Enabled = IIf(gcAction = CCMConst.gkActionAdd, True, False)
-                gcAction = CCMConst.gkActionCancel
             Case vbCancel
                 gcAction = CCMConst.gkActionCancel
                 goCommonFunctions.LD_ClearControls(Me)
@@ -576,7 +580,7 @@ Public Class frmUTISuspensionMaster
     Private Sub SearchRecord() Handles Me.LD_FindClicked
         Try
             If ctxtSuspensionCode.Text.Trim() <> "" Then
-                Dim objSearch As New frmCommonSearch
+                Using objSearch As New frmCommonSearch
                 gcAction = CCMConst.gkActionSearch
                 Dim lcResult() As String
                 Dim lcSearchSQL As String = ""
@@ -597,6 +601,7 @@ Public Class frmUTISuspensionMaster
                     DNFillDisplay.Position = objSearch.pnNetPosition
                     grVwSuspensionMaster.FocusedRowHandle = objSearch.pnNetPosition
                 End With
+                End Using
             Else
                 XtraMessageBox.Show(_Msg_EnterCode, gkAuthentication & Text, MessageBoxButtons.OK)
             End If
