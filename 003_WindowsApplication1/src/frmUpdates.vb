@@ -30,8 +30,8 @@ Public Class frmUpdates
             rchtxtUpdate.ReadOnly = True
             ' False overwrites Updates.doc on every load, so it always matches the embedded
             ' resource. If the write fails, the error is logged and nothing is loaded.
-            My.Computer.FileSystem.WriteAllBytes(Application.StartupPath + "\Updates.doc", My.Resources.Updates, False)
-            rchtxtUpdate.LoadDocument(Application.StartupPath + "\Updates.doc")
+            My.Computer.FileSystem.WriteAllBytes(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Updates.doc"), My.Resources.Updates, False)
+            rchtxtUpdate.LoadDocument(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Updates.doc"))
         Catch ex As Exception
             LogError(ex, Me)
         End Try
