@@ -83,10 +83,11 @@ Partial Public Class frmUploadDocuments
         End Try
     End Sub
     Private Sub ctxtClientCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtClientCode.KeyDown
-        Dim cmd As New frmCommonSearch
+        Dim cmd As frmCommonSearch = Nothing
         Try
             If e.KeyCode = Keys.F2 Then
                 Dim csearch As New frmCommonSearch
+                cmd = csearch
                 Dim mccomm As String
                 mccomm = ""
                 mccomm = mccomm & " SELECT distinct TBLCLMAST.CCLIENTCODE as ""Client Code"", TBLCLMAST.CCLIENTNAME as ""Client Name"","
@@ -134,6 +135,8 @@ Partial Public Class frmUploadDocuments
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            If cmd IsNot Nothing Then cmd.Dispose()
         End Try
     End Sub
 
@@ -193,7 +196,7 @@ Partial Public Class frmUploadDocuments
         mbpicedited = False
         If chkCKYCDocument.CheckState = CheckState.Checked Then
             OpenFileDialog1.FileName = "  "
-            OpenFileDialog1.Filter = "(*.PDF;*.JPG;*.JPEG;*.TIF;*.TIFF)|*.PDF;*.JPG;*.JPEG;*.TIF;"
+            OpenFileDialog1.Filter = "(*.PDF;*.JPG;*.JPEG;*.TIF;*.TIFF)|*.PDF;*.JPG;*.JPEG;*.TIF;*.TIFF"
             If OpenFileDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 btnLoadDoc.Text = OpenFileDialog1.FileName
                 If (UCase(leDocId.Text.Trim) = "PHOTOGRAPH") Then
@@ -221,7 +224,9 @@ Partial Public Class frmUploadDocuments
                 Else
                     lopicedit.Dock = DockStyle.Fill
                     ' Image.FromFile keeps the file locked until the image is disposed.
+                    Dim loOldImage As Image = lopicedit.Image
                     lopicedit.Image = Image.FromFile(OpenFileDialog1.FileName())
+                    If loOldImage IsNot Nothing Then loOldImage.Dispose()
                     loPcLoadDoc.Controls.Add(lopicedit)
                 End If
                 ' Save stays disabled until a file has been accepted.
@@ -233,6 +238,10 @@ Partial Public Class frmUploadDocuments
         Else
             ' Proof ID 100 is loaded as an image and every other proof ID only as PDF. EditValue
             ' must hold a numeric ID here.
+            If leDocId.EditValue Is Nothing Then
+                XtraMessageBox.Show("Please select a document", Me.Text)
+                Exit Sub
+            End If
             If ((CDbl(leDocId.EditValue.ToString.Trim)) <> 100.0) Then
                 OpenFileDialog1.FileName = "*.Pdf"
                 OpenFileDialog1.Filter = "All|*.Pdf"
@@ -260,7 +269,9 @@ Partial Public Class frmUploadDocuments
 
                     mcfilename = OpenFileDialog1.SafeFileName()
                     lopicedit.Dock = DockStyle.Fill
+                    Dim loOldImage As Image = lopicedit.Image
                     lopicedit.Image = Image.FromFile(OpenFileDialog1.FileName())
+                    If loOldImage IsNot Nothing Then loOldImage.Dispose()
                     loPcLoadDoc.Controls.Add(lopicedit)
                     cmdSave.Enabled = True
                 End If
@@ -429,6 +440,8 @@ Partial Public Class frmUploadDocuments
                     ' client's documents.
                     grConClientList.DataSource = Nothing
                 End If
+            Else
+                waitDialog.Dispose()
             End If
         Catch ex As Exception
             waitDialog.Dispose()
