@@ -223,6 +223,11 @@ Partial Public Class frmUploadDocuments
     End Sub
 
     Private Sub btnLoadDoc_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles btnLoadDoc.ButtonClick
+        ' A document type has to be chosen before a file can be loaded.
+        If leDocId.EditValue Is Nothing Then
+            leDocId.Focus()
+            Exit Sub
+        End If
         ' Take both preview controls out of the popup before loading, so only the viewer for the
         ' new file is shown. Removing a control that is not in the collection does nothing.
         GrapgicsDc.Controls.Remove(docM)
@@ -262,7 +267,9 @@ Partial Public Class frmUploadDocuments
                     docM.LoadDocument(OpenFileDialog1.FileName)
                 Else
                     imagePicDc.Dock = DockStyle.Fill
+                    Dim prevImage As Image = imagePicDc.Image
                     imagePicDc.Image = Image.FromFile(OpenFileDialog1.FileName)
+                    If prevImage IsNot Nothing Then prevImage.Dispose()
                     GrapgicsDc.Controls.Add(imagePicDc)
 
                 End If
@@ -304,7 +311,9 @@ Partial Public Class frmUploadDocuments
                     FileNameDc = OpenFileDialog1.SafeFileName
                     imagePicDc.Dock = DockStyle.Fill
 
+                    Dim prevImage As Image = imagePicDc.Image
                     imagePicDc.Image = Image.FromFile(OpenFileDialog1.FileName)
+                    If prevImage IsNot Nothing Then prevImage.Dispose()
                     GrapgicsDc.Controls.Add(imagePicDc)
                     cmdSave.Enabled = True
 
