@@ -83,6 +83,11 @@ Partial Public Class frmUploadDocuments
                     ' The wait dialog is disposed before the grid is bound or the message box is
                     ' shown, so it does not sit over either.
                     obj.Dispose()
+                    ' Columns left by an eKYC list are cleared, so these columns are made again.
+                    If grVwClientList.Columns("NDOCUMENTID") Is Nothing Then
+                        grConClientList.DataSource = Nothing
+                        grVwClientList.Columns.Clear()
+                    End If
                     grConClientList.DataSource = lcQryResultCCL
                     grVwClientList.OptionsBehavior.Editable = False
                     grVwClientList.Columns("PSCANNEDDOCUMENT").Visible = False
@@ -102,6 +107,8 @@ Partial Public Class frmUploadDocuments
                     XtraMessageBox.Show("No Data Found For this Client Code", "ZENSATRO - Upload & View Document", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     grConClientList.DataSource = Nothing
                 End If
+            Else
+                obj.Dispose()
             End If
         Catch exp As Exception
             obj.Dispose()
@@ -139,6 +146,8 @@ Partial Public Class frmUploadDocuments
                     XtraMessageBox.Show("No Data Found For this Client Code", "ZENSATRO - Upload & View Document", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     grConClientList.DataSource = Nothing
                 End If
+            Else
+                obj.Dispose()
             End If
         Catch exp As Exception
             obj.Dispose()
@@ -321,8 +330,8 @@ Partial Public Class frmUploadDocuments
 
             Dim ans As String = XtraMessageBox.Show("Do You Want To Save", "ZENSATRO - " + Text, MessageBoxButtons.YesNoCancel)
             If ans = vbYes Then
+                Dim obj As DevExpress.Utils.WaitDialogForm = New DevExpress.Utils.WaitDialogForm("Please Wait", "Saving Document")
                 Try
-                    Dim obj As DevExpress.Utils.WaitDialogForm = New DevExpress.Utils.WaitDialogForm("Please Wait", "Saving Document")
                     Dim lcSqlstrbody As String = ""
                     lcSqlstrbody = "select tblclmast.ncommonclientnumber from tblclmast where tblclmast.cclientcode='" & ctxtClientCode.Text.Replace("'", "''") & "' "
                     Dim lcQryResult1 As DataTable = LD_DataTable(lcSqlstrbody, gcUserId, gcUserPass, gcDataString(0), lcSqlStrHead)
@@ -415,6 +424,7 @@ Partial Public Class frmUploadDocuments
                         cmdImageEdit.Enabled = False
                     End If
                 Catch exp As Exception
+                    obj.Dispose()
                     CatchOperations(exp, Me)
                 End Try
             ElseIf ans = vbNo Then
