@@ -116,6 +116,8 @@ Partial Public Class frmUploadDocuments
                         XtraMessageBox.Show("No Records Found", "Confirmation", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         grConClientList.DataSource = Nothing
                 End Select
+            Else
+                objRes.Dispose()
             End If
         Catch ex As Exception
             objRes.Dispose()
@@ -163,6 +165,8 @@ Partial Public Class frmUploadDocuments
                     Dim objResult As DialogResult = XtraMessageBox.Show("No Records Found", "Confirmation", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     grConClientList.DataSource = Nothing
                 End If
+            Else
+                objRes.Dispose()
             End If
         Catch ex As Exception
             objRes.Dispose()
@@ -199,6 +203,8 @@ Partial Public Class frmUploadDocuments
                         Dim objResult As DialogResult = XtraMessageBox.Show("No Records Found", "Confirmation", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         grConClientList.DataSource = Nothing
                 End Select
+            Else
+                objRes.Dispose()
             End If
         Catch ex As Exception
             objRes.Dispose()
