@@ -98,7 +98,7 @@ Partial Public Class frmUploadDocuments
         Try
             If mcImpexpOption = "Modification Document" Then
                 If e.KeyCode = Keys.F2 Then
-                    Dim lcSearchform2 As New frmCommonSearch
+                    Using lcSearchform2 As New frmCommonSearch
                     lcSqlQuery = ""
 
                     ' The first five columns line up with Fields(0) to Fields(4) read after the
@@ -142,7 +142,7 @@ Partial Public Class frmUploadDocuments
                         .StartPosition = FormStartPosition.CenterParent
                         ' Each entry is a caption and a column joined by §, and entries are
                         ' separated by ¥.
-                        .SearchFiledsList = "Client Code§TBLCLMAST.cclientcode¥Client Name§TBLCLMAST.cclientname¥Tran No§TBLckycupdated.NEDITTRANNUMBER¥Holder§TBLckycupdated.NHOLDER¥Modified Date§TBLckycupdated.DUPDATEDON¥Status Flag§TBLckycupdated.CMAKER¥Name Update Flag§TBLckycupdated.CNAMEUPDATEFLAG§¥Entity Update Flag§TBLckycupdated.CENTITYUPDATEFLAG¥Address Change Flag§TBLckycupdated.CADDRESSCHANGEFLAG¥Contact Change Flag§TBLckycupdated.CCONTACTCHANGEFLAG¥IPV Update Flag§TBLckycupdated.CIPVUPDATEFLAG¥Own Code§tblldcldetails.cowncode¥Terminal Code§tblldcldetails.cterminalid¥Cdsl Client Bo Dpid§tblcdslcldetails.cclientboid¥Nsdl Client BoDp id§tblnsdlcldetails.cclientboid"
+                        .SearchFiledsList = "Client Code§TBLCLMAST.cclientcode¥Client Name§TBLCLMAST.cclientname¥Tran No§TBLckycupdated.NEDITTRANNUMBER¥Holder§TBLckycupdated.NHOLDER¥Modified Date§TBLckycupdated.DUPDATEDON¥Status Flag§TBLckycupdated.CSTATUSFLAG¥Name Update Flag§TBLckycupdated.CNAMEUPDATEFLAG§¥Entity Update Flag§TBLckycupdated.CENTITYUPDATEFLAG¥Address Change Flag§TBLckycupdated.CADDRESSCHANGEFLAG¥Contact Change Flag§TBLckycupdated.CCONTACTCHANGEFLAG¥IPV Update Flag§TBLckycupdated.CIPVUPDATEFLAG¥Own Code§tblldcldetails.cowncode¥Terminal Code§tblldcldetails.cterminalid¥Cdsl Client Bo Dpid§tblcdslcldetails.cclientboid¥Nsdl Client BoDp id§tblnsdlcldetails.cclientboid"
 
                         .SearchSQL = lcSqlQuery
                         .ctxtSreachText.Text.ToUpper()
@@ -164,6 +164,7 @@ Partial Public Class frmUploadDocuments
 
 
                     End With
+                    End Using
                 ElseIf e.KeyCode = Keys.Space Then
                     ' Stops a typed space from reaching the box, so spaces never enter the
                     ' transaction number from the keyboard.
@@ -172,6 +173,8 @@ Partial Public Class frmUploadDocuments
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            lcSearchForm.Dispose()
         End Try
     End Sub
 
