@@ -173,6 +173,7 @@ Partial Public Class frmUploadDocuments
                             cmdImageEdit.Enabled = False
                         End If
                     Catch ex As Exception
+                        If wdDocument IsNot Nothing Then wdDocument.Dispose()
                         HandleException(ex, Me)
 
                     End Try
@@ -229,7 +230,7 @@ Partial Public Class frmUploadDocuments
 
         Try
             ''===================GOOGLE CLOUD==============================
-            If Trim(sftpServerName).Substring(0, 4) = "gs://" Then
+            If Trim(sftpServerName).StartsWith("gs://") Then
                 ''============Calling Google Storage Upload Service=============
                 Ftp_Transfer_Doc = Gcloud_Upload_Doc(pfilepath, Trim(fileInf.Name), Val(sftpPortNo.Trim()), sftpServerName, sftpUser, sftp_Pass, "N", sSubDirectory)
                 Return Ftp_Transfer_Doc
