@@ -65,8 +65,10 @@ Partial Public Class frmUploadDocuments
 
                 Dim response As FtpWebResponse = CType(request.GetResponse, FtpWebResponse)
                 Dim FtpFstream As Stream = response.GetResponseStream
+                Try
                 If UCase(Sumber).IndexOf(".ZIP") > 0 Or UCase(Sumber).IndexOf(".PDF") > 0 Then
                     Dim Fsstream As New FileStream(gs_FullPath_Upload & "\UploadDocuments\" + Sumber, FileMode.Create, FileAccess.ReadWrite)
+                    Try
                     Dim readCount As Integer = 0
                     ' Copies in 2048-byte chunks until Read returns 0. The last pass writes zero
                     ' bytes.
@@ -74,7 +76,9 @@ Partial Public Class frmUploadDocuments
                         readCount = FtpFstream.Read(buffer, 0, buffer.Length)
                         Fsstream.Write(buffer, 0, readCount)
                     Loop While readCount <> 0
+                    Finally
                     Fsstream.Close()
+                    End Try
                 Else 'File Picture
                     ' In file-server mode, images still come from the grid's DocFile column, not
                     ' from the FTP stream.
@@ -87,8 +91,10 @@ Partial Public Class frmUploadDocuments
                         .Show()
                     End With
                 End If
+                Finally
                 FtpFstream.Close()
                 response.Close()
+                End Try
             End If
 
             gcDocFileName = Sumber
@@ -99,19 +105,20 @@ Partial Public Class frmUploadDocuments
                 If UCase(Sumber).IndexOf(".ZIP") > 0 Then
                     ' Removes an earlier extraction so files from a previous copy of the archive
                     ' do not remain.
-                    If Directory.Exists(gs_FullPath_Upload & "\UploadDocuments\" + Sumber.Replace(".zip", "")) = True Then
-                        Directory.Delete(gs_FullPath_Upload & "\UploadDocuments\" + Sumber.Replace(".zip", ""), True)
+                    If Directory.Exists(gs_FullPath_Upload & "\UploadDocuments\" + Replace(Sumber, ".zip", "", 1, -1, CompareMethod.Text)) = True Then
+                        Directory.Delete(gs_FullPath_Upload & "\UploadDocuments\" + Replace(Sumber, ".zip", "", 1, -1, CompareMethod.Text), True)
                     End If
                     'Jika Directory Tidak Ada
-                    If Not Directory.Exists(gs_FullPath_Upload & "\UploadDocuments\" + Sumber.Replace(".zip", "")) = True Then
-                        Dim vDirInfo As IO.DirectoryInfo = Directory.CreateDirectory(gs_FullPath_Upload & "\UploadDocuments\" + Sumber.Replace(".zip", ""))
-                        Dim vRes As Boolean = oArch.UnZipToDirectory(gs_FullPath_Upload & "\UploadDocuments\" + Sumber, gs_FullPath_Upload & "\UploadDocuments\" + Sumber.Replace(".zip", ""), Entity.Archive.OverWrite.Always)
+                    If Not Directory.Exists(gs_FullPath_Upload & "\UploadDocuments\" + Replace(Sumber, ".zip", "", 1, -1, CompareMethod.Text)) = True Then
+                        Dim vDirInfo As IO.DirectoryInfo = Directory.CreateDirectory(gs_FullPath_Upload & "\UploadDocuments\" + Replace(Sumber, ".zip", "", 1, -1, CompareMethod.Text))
+                        Dim vRes As Boolean = oArch.UnZipToDirectory(gs_FullPath_Upload & "\UploadDocuments\" + Sumber, gs_FullPath_Upload & "\UploadDocuments\" + Replace(Sumber, ".zip", "", 1, -1, CompareMethod.Text), Entity.Archive.OverWrite.Always)
                     End If
-                    Dim AllFiles As New DirectoryInfo(gs_FullPath_Upload & "\UploadDocuments\" + Sumber.Replace(".zip", ""))
+                    Dim AllFiles As New DirectoryInfo(gs_FullPath_Upload & "\UploadDocuments\" + Replace(Sumber, ".zip", "", 1, -1, CompareMethod.Text))
                     Dim vFileInfo() As FileInfo = AllFiles.GetFiles("*.*", SearchOption.AllDirectories)
                     'Search For File 
                     For Each vFile In vFileInfo
                         cDocFilePath = vFile.FullName
+                        If UCase(cDocFilePath).IndexOf(".PDF") > 0 Then Exit For
                     Next
                 Else
                     cDocFilePath = gs_FullPath_Upload & "\UploadDocuments\" + Sumber
