@@ -184,7 +184,9 @@ Partial Public Class frmUploadDocuments
             pccDocumentView.Controls.Remove(picDocument)
             ' The image is read again from the path in btnLoadDoc, so the edited file on disk is
             ' shown. Image.FromFile keeps that file locked while the image is in use.
+            Dim oldImage As System.Drawing.Image = picDocument.Image
             picDocument.Image = System.Drawing.Image.FromFile(btnLoadDoc.Text)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             pccDocumentView.Controls.Add(picDocument)
         End If
     End Sub
