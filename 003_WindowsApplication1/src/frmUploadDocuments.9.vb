@@ -22,7 +22,7 @@ Partial Public Class frmUploadDocuments
             lePoaPanNumber.Visible = False
             lblPoaPanNumber.Visible = False
         End If
-        If cboHolderNo.Text.Trim = "3rd" Then
+        If cboHolderNo.Text.Trim = "2nd" Then
             ' Clearing the source first keeps a previous client's PAN list from staying in the
             ' picker if the reload returns nothing.
             lePoaPanNumber.Properties.DataSource = Nothing
@@ -75,7 +75,7 @@ Partial Public Class frmUploadDocuments
             If pcTaskCode = "61" Then
                 Select Case e.KeyCode
                     Case Keys.F2
-                        Dim pcSearchFormTR As New frmCommonSearch
+                        Using pcSearchFormTR As New frmCommonSearch
                         Dim gstrSQL As String = ""
                         gstrSQL = pobjclsUtility.getuploaddocument(gcFinYear, 15, "", "", "", "", "", "", "", ddpfromdt.Text, ddptodt.Text, gcDataBaseName)
                         ' Only for SYSADM is the built SQL decrypted, and only the text before the
@@ -114,6 +114,7 @@ Partial Public Class frmUploadDocuments
                             pcHolderNo = Data_Array(4).ToString.Trim
                             FillPanNumber(pcHolderNo)
                         End With
+                        End Using
                     Case Keys.Space
                         ' Space is swallowed so no blanks can be typed into the transaction
                         ' number.
