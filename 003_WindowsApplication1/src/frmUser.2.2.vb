@@ -455,8 +455,8 @@ Partial Public Class frmUser
             lookup.pcBrowFormCap = "Browse : Create Users & Assign Roles Details"
             lookup.pcColWidth = "100,200"
             lookup.pcBrowQuery = lcSql
-            ' The browse returns the COPERATOR value of the chosen row.
-            lookup.pcBrowseInputString = "COPERATOR"
+            ' The browse returns the Operator value of the chosen row.
+            lookup.pcBrowseInputString = "Operator"
             lookup.ShowDialog(Me)
             ' An empty return means nothing was chosen, so the current display is kept.
             If lookup.pcBrowRetString = String.Empty Then
