@@ -149,7 +149,7 @@ Partial Public Class frmUser
             If mCucat = "I" Or mCucat = "U" Then
                 ' With no role rows in the grid, the tick is undone instead of marking roles.
                 If grVwUser.RowCount = 0 Then
-                    XtraMessageBox.Show("No Roles Details Found", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                    If chkCCMAdminRole.Checked Then XtraMessageBox.Show("No Roles Details Found", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                     chkCCMAdminRole.Checked = False
                     Exit Sub
                 End If
@@ -203,7 +203,7 @@ Partial Public Class frmUser
                 cRef = ""
                 ' These are the roles currently granted to the user in Oracle. They are used only
                 ' to pre-tick matching rows in the lookup table.
-                cRef = cRef & " Select Granted_Role as CROLECODE from dba_role_privs Where Trim(Grantee) = '" & mCUserName.Trim.Replace("'", "''") & "' "
+                cRef = cRef & " Select Granted_Role as CROLECODE from dba_role_privs Where Trim(Upper(Grantee)) = '" & mCUserName.Trim.ToUpper.Replace("'", "''") & "' "
                 moRolesGranted = ModDataCall.LD_DataTable(cRef, gcUserId, gcUserPass, gcDataString(0), cErrmsg)
                 If cErrmsg.Trim.Substring(0, 2) = "99" = False Then
                     XtraMessageBox.Show(cErrmsg.Substring(2).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
