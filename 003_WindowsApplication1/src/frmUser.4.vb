@@ -40,6 +40,7 @@ Partial Public Class frmUser
                 ' AcceptChanges drops rows marked Deleted and commits the rest, so the loop only
                 ' writes rows still in the table.
                 dtDataForSave.AcceptChanges()
+                Try
                 For intCount As Integer = 0 To dtDataForSave.Rows.Count - 1
                     ' Each row becomes "username,level,Y/N," with a trailing comma. The
                     ' reset-password column must hold a value CBool accepts, because DBNull makes
@@ -50,7 +51,9 @@ Partial Public Class frmUser
                 Next
                 ' "EndData" marks the end of the row list in the file.
                 objWriter.WriteLine("EndData")
-                objWriter.Close()
+                Finally
+                    objWriter.Close()
+                End Try
 
                 '******** Logic to save data in maildata table **********
                 If LDG_ftpTransferSSH(LDD_mailFileLocation, strBody) = True Then
@@ -98,6 +101,9 @@ Partial Public Class frmUser
                             DNFillDisplay.Enabled = True
                         End If
                     End If
+                Else
+                    WaitForm.Instance("IsSplashFormVisible", Nothing) = False
+                    DevExpress.XtraEditors.XtraMessageBox.Show("The file could not be uploaded.", "" & Me.Text, MessageBoxButtons.OK)
                 End If
             End If
         Catch ex As Exception
