@@ -84,7 +84,11 @@ Partial Public Class frmUser
                 swUser.Close()
                 ' If the upload fails, the procedure is never called and the account is left
                 ' unchanged.
-                If Not UploadFile(gcLocalPath, lcFilePath) Then Exit Sub
+                If Not UploadFile(gcLocalPath, lcFilePath) Then
+                    WaitForm.Instance("", Nothing) = False
+                    XtraMessageBox.Show("Upload of the user file failed.", "" & Me.Text, MessageBoxButtons.OK)
+                    Exit Sub
+                End If
                 alParams = New ArrayList
                 ' ArrayList parameters are positional, so the order of these adds must match what
                 ' the procedure reads.
@@ -142,7 +146,9 @@ Partial Public Class frmUser
                 FillDisplay(dtUser.Rows(0)(0).ToString())
                 DNFillDisplay.Enabled = True
             End If
-        Catch ex As Exception : throw_error(ex, Me)
+        Catch ex As Exception
+            If swUser IsNot Nothing Then swUser.Close()
+            throw_error(ex, Me)
         End Try
     End Sub
 
@@ -173,8 +179,8 @@ Partial Public Class frmUser
             Select Case e.Button.ButtonType.ToString()
                 Case "First" : nPosition = 0
                 Case "Last" : nPosition = dtUser.Rows.Count - 1
-                Case "PREV" : nPosition += 1
-                Case "NEXT" : nPosition -= 1
+                Case "PREV" : nPosition -= 1
+                Case "NEXT" : nPosition += 1
 
             End Select
 
