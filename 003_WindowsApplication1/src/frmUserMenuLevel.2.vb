@@ -41,7 +41,6 @@ Partial Public Class frmUserMenuLevel
                 ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Exit, frmMenu.mnuUserMenuSetting)
                 Me.Close()
             End If
-            ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Exit, frmMenu.mnuUserMenuSetting)
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
@@ -438,6 +437,7 @@ Partial Public Class frmUserMenuLevel
             ' shorter than two characters throws here and ends in CatchOperations.
             If Not lcStrMsg.Substring(0, 2) = "99" Then
                 XtraMessageBox.Show(lcArrMsg(0).Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                mCuact = "L"
                 cmdSave.Enabled = False
                 cmdEdit.Enabled = True
                 cmdExit.Enabled = True
@@ -506,7 +506,7 @@ Partial Public Class frmUserMenuLevel
             If e.PrevFocusedColumn.FieldName = "Restrict(Y/N)" Then
                 Dim lnrowcount As Integer = grvwMenuDetails.FocusedRowHandle
                 Dim lcrestrict As String
-                lcrestrict = grvwMenuDetails.GetRowCellValue(lnrowcount - 1, "Restrict(Y/N)").ToString.Trim
+                lcrestrict = grvwMenuDetails.GetRowCellValue(Math.Max(lnrowcount - 1, 0), "Restrict(Y/N)").ToString.Trim
                 If XtraMessageBox.Show("Mark this to all?", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then
                     For lnindex = lnrowcount To grvwMenuDetails.RowCount - 1
                         grvwMenuDetails.SetRowCellValue(lnindex, "Restrict(Y/N)", lcrestrict)
