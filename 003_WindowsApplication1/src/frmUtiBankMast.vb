@@ -45,8 +45,10 @@ Public Class frmUtiBankMast
  Private Sub frmUtiBankMast_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
   ' Escape goes to refresh, which still asks for confirmation before clearing anything.
   If e.KeyChar = Chr(27) Then
-   pcMode = ""
-   pcMode = "R"
+   If pcMode <> "N" And pcMode <> "M" Then
+    pcMode = ""
+    pcMode = "R"
+   End If
    RaiseEvent eRefresh()
   End If
  End Sub
@@ -395,11 +397,11 @@ Public Class frmUtiBankMast
      SQuery = SQuery & "FROM Sec_utibankmast "
      ' The name is trimmed and upper-cased before comparison. The editor already forces upper case
      ' on entry.
-     SQuery = SQuery & "WHERE trim(CBANKNAME)= '" & UCase(ctxtBankName.Text.Trim.Replace("'", "''")) & "'"
+     SQuery = SQuery & "WHERE trim(CBANKNAME)= '" & UCase(ctxtBankName.Text.Trim.Replace("'", "''")) & "' AND NBANKCODE <> '" & ntxtBankCode.Text.Trim.Replace("'", "''") & "'"
 
      lcstr = OcValidate.GetRecord(SQuery, 0)
-     ' An empty result from GetRecord is treated as a duplicate name, and saving stops.
-     If lcstr = "" Then
+     ' An empty result or a nonzero count from GetRecord is treated as a duplicate name, and saving stops.
+     If lcstr = "" OrElse Val(lcstr) > 0 Then
       Dim E As DialogResult = XtraMessageBox.Show("Bank name already exists.", Me.Text)
       ctxtBankName.Focus()
      Else
@@ -437,10 +439,10 @@ Public Class frmUtiBankMast
    End If
   ElseIf msgstr = vbNo Then
    ocCommon.LD_EnableChange(Me, True)
-   ' This must run before pcMode is overwritten with "C". The code editor is re-enabled only when
+   ' The edit mode is kept so the next save sends it again. The code editor is re-enabled only when
    ' the abandoned save was a new entry.
    ntxtBankCode.Enabled = IIf(pcMode = "N", True, False)
-   pcMode = "C"
+   pcMode = IIf(pcMode = "N", "N", "M")
   ElseIf msgstr = vbCancel Then
    pcMode = "C"
    ocCommon.LD_ClearControls(Me)
