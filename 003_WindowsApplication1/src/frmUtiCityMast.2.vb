@@ -41,7 +41,6 @@ Public Class frmUtiCityMast
   End Sub
   Private Sub frmUtiCityMast_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
     If e.KeyChar = ChrW(Keys.Escape) Then
-      mCucat = "R"
       RaiseEvent frmRefresh()
     End If
   End Sub
@@ -132,8 +131,8 @@ Public Class frmUtiCityMast
       End If
       If loDatatable.Rows.Count = 0 Then Exit Sub
 
-      ntxtUTICityCode.Text = Trim(loDatatable(0)("nCityCode").ToString)
-      ctxtUTICityName.Text = Trim(loDatatable(0)("cCityName").ToString)
+      ntxtUTICityCode.Text = Trim(loDatatable.Rows(0)("nCityCode").ToString)
+      ctxtUTICityName.Text = Trim(loDatatable.Rows(0)("cCityName").ToString)
 
     Catch ex As Exception
       CatchOperations(ex, Me)
@@ -377,7 +376,6 @@ Public Class frmUtiCityMast
     ElseIf lnResponse = Windows.Forms.DialogResult.No Then
       moLdcommFunc.LD_EnableChange(Me, True)
       ntxtUTICityCode.Enabled = IIf(mCucat = "I", True, False)
-      mCucat = "X"
 
     ElseIf lnResponse = Windows.Forms.DialogResult.Cancel Then
       mCucat = "X"
@@ -533,8 +531,8 @@ Public Class frmUtiCityMast
   Function CityCodeExist(ByVal nCityCode As Integer) As Integer
     Dim lcErrStr As String = ""
     Dim lcQueryString As Object = ""
-    lcQueryString += " Select tblUticitymaster.nCitycode as nCitycode from tblUticitymaster tblUticitymaster "
-    lcQueryString += " Where tblUticitymaster.nCitycode = " & nCityCode
+    lcQueryString += " Select tblUtiCityMast.nCitycode as nCitycode from tblUtiCityMast tblUtiCityMast "
+    lcQueryString += " Where tblUtiCityMast.nCitycode = " & nCityCode
 
     Dim loDataTable As DataTable
     loDataTable = LD_DataTable(lcQueryString, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
