@@ -139,7 +139,7 @@ Partial Class frmUtiCityMast
         Me.ntxtUTICityCode.Properties.AppearanceReadOnly.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
         Me.ntxtUTICityCode.Properties.Mask.EditMask = "[0-9]{1,5}"
         Me.ntxtUTICityCode.Properties.Mask.IgnoreMaskBlank = False
-        Me.ntxtUTICityCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.ntxtUTICityCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ntxtUTICityCode.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ntxtUTICityCode.Properties.MaxLength = 5
         Me.ntxtUTICityCode.Size = New System.Drawing.Size(67, 22)
