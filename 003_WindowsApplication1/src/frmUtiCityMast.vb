@@ -53,10 +53,9 @@ Public Class frmUtiCityMast
     End Sub
 
     Private Sub frmUtiCityMast_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Chr(27) is Esc: it sets view mode and asks to refresh, which drops any pending add or
+        ' Chr(27) is Esc: it asks to refresh, which sets view mode and drops any pending add or
         ' edit once confirmed.
         If e.KeyChar = Chr(27) Then
-            mcInsertUpdate = PUBLIC_CONST_VIEW
             RaiseEvent RefreshData()
         End If
     End Sub
@@ -119,7 +118,7 @@ Public Class frmUtiCityMast
 
             Next
 
-            WaitForm.Instance("Please Wait", Nothing) = True
+            WaitForm.Instance("Please Wait", Nothing) = False
 
         Catch ex As Exception
             MessageBox(ex, Me)
@@ -508,6 +507,7 @@ Public Class frmUtiCityMast
                                 RefToolBar.LD_EnableDisableToolBar(Me.brMainMenu, "mnuSave")
                                 ObjUtiCityMaster.LD_EnableChange(Me, False)
                                 DNFillDisplay.Enabled = True
+                                mcInsertUpdate = PUBLIC_CONST_VIEW
 
                             End If
                         End If
@@ -517,10 +517,9 @@ Public Class frmUtiCityMast
             Case 7
 
                 ObjUtiCityMaster.LD_EnableChange(Me, True)
-                ' Read the mode before the next line overwrites it; the code box reopens only for
-                ' a new record, since an existing code is the key and stays locked.
+                ' The mode is kept; the code box reopens only for a new record, since an existing
+                ' code is the key and stays locked.
                 ntxtUTICityCode.Enabled = IIf(mcInsertUpdate = PUBLIC_CONST_EDIT, True, False)
-                mcInsertUpdate = PUBLIC_CONST_MENU_RefreshQuery
             ' 2 is DialogResult.Cancel: the pending entry is dropped, the list reloaded, and the
             ' row the grid had focused is shown again, or the first row when none is.
             Case 2
@@ -616,7 +615,7 @@ Public Class frmUtiCityMast
             Logger.WriteLog(LogCategory.Trace, "EncryptedQyery: " & cQuery)
         End If
         dt = ResultTable(cQuery, GSTR_CONSTRING, GSTR_DBTYPE, GSTR_DBNAME(0), QString, GSTR_ENCRYPTION)
-        If dt.Rows.Count > 0 Then
+        If dt.Rows.Count > 0 AndAlso Val(dt.Rows(0)(0).ToString) > 0 Then
             DevExpress.XtraEditors.XtraMessageBox.Show(Message.GSTR_EXIST_CODE, "" + CommonApp_TITLE + Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             ntxtUTICityCode.Focus()
             Return 0
@@ -708,12 +707,16 @@ Public Class frmUtiCityMast
         End With
 
         ' An empty return string means nothing was picked.
-        If objUtiCityMastBrowse.pcBrowRetString = String.Empty Then Exit Sub
+        If objUtiCityMastBrowse.pcBrowRetString = String.Empty Then
+            objUtiCityMastBrowse.Dispose()
+            Exit Sub
+        End If
 
 
         TieTextFields(objUtiCityMastBrowse.pcBrowRetString)
         DNFillDisplay.Position = objUtiCityMastBrowse.pnNetPosition
         Me.grVwUTICityMaster.FocusedRowHandle() = objUtiCityMastBrowse.pnNetPosition
+        objUtiCityMastBrowse.Dispose()
     End Sub
 
     Private Sub SearchRecord() Handles Me.Search
@@ -756,6 +759,7 @@ Public Class frmUtiCityMast
             DNFillDisplay.Position = objUtiCityMastSearch.pnNetPosition
             Me.grVwUTICityMaster.FocusedRowHandle = objUtiCityMastSearch.pnNetPosition
         End If
+        objUtiCityMastSearch.Dispose()
     End Sub
 
     ''' <summary>
