@@ -20,7 +20,7 @@ Public Class frmUtiCountryMast
     Dim moLdcommFunc As New LDcommonFunctions
     ''' <summary>
     ''' Mode flag: "I" insert, "U" update, "D" delete, "R" refresh, "X" after the save prompt is
-    ''' declined. The grid, navigator and key handlers test for "I" and "U" so they do not overwrite
+    ''' cancelled. The grid, navigator and key handlers test for "I" and "U" so they do not overwrite
     ''' values being edited.
     ''' </summary>
     Dim mCucat As String
@@ -68,7 +68,6 @@ Public Class frmUtiCountryMast
         ' KeyPreview is True, so Escape reaches the form from any control and goes through the
         ' same confirmation as Refresh.
         If e.KeyChar = Chr(Keys.Escape) Then
-            mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -420,10 +419,10 @@ Public Class frmUtiCountryMast
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = "R"
         ElseIf lcMessage = MsgBoxResult.No Then
             moLdcommFunc.LD_EnableChange(Me, True)
             ntxtCountryCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf lcMessage = MsgBoxResult.Cancel Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
@@ -529,7 +528,7 @@ Public Class frmUtiCountryMast
         End Try
     End Sub
     ''' <summary>
-    ''' Shared by both editors. sender is late-bound, so F2 writes the chosen name into whichever
+    ''' Shared by both editors. F2 writes the chosen name into the name editor, whichever
     ''' editor raised the key.
     ''' </summary>
     Private Sub ctxtCountryName_KeyDown(sender As Object, e As KeyEventArgs) Handles ntxtCountryCode.KeyDown, ctxtCountryName.KeyDown
@@ -545,7 +544,7 @@ Public Class frmUtiCountryMast
                 loForm.mcoption = "UTICOUNTRY"
                 loForm.ShowDialog(Me)
                 If Not loForm.pcutimastername = "" Then
-                    sender.Text = loForm.pcutimastername
+                    ctxtCountryName.Text = loForm.pcutimastername
                 End If
                 ' The bulk master form may have added records, so the list and the grid are
                 ' reloaded.
