@@ -50,7 +50,7 @@ Partial Public Class frmUtiCountryMast : Implements IMenuDetails
     Private Sub frmUtiCountryMast_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Escape runs the same confirm-and-reset path as the Cancel toolbar item.
         If e.KeyChar = Chr(Keys.Escape) Then
-            mcOption = "View"
+            If mcOption <> "Add" And mcOption <> "Edit" Then mcOption = "View"
             RaiseEvent Cancel()
         End If
     End Sub
@@ -450,7 +450,7 @@ Partial Public Class frmUtiCountryMast : Implements IMenuDetails
             ' No keeps the entry open. The code field is re-enabled only for a new entry, matching
             ' Edit, which locks the code.
             ntxtCountryCode.Enabled = IIf(mcOption = "Add", True, False)
-            mcOption = "VIEW"
+            If mcOption <> "Add" And mcOption <> "Edit" Then mcOption = "VIEW"
         ElseIf intyesno = vbCancel Then
             mcOption = "VIEW"
             clsCommon.LD_ClearControls(Me)
