@@ -14,6 +14,7 @@ Public Class frmUtiOccuMast
     Private moDataTable As New DataTable
     Private moLdcommFunc As New LDcommonFunctions
     Private mCucat As String
+    Private mlFormCleared As Boolean
 
 #End Region
 #Region "Dlegate Declatation"
@@ -61,8 +62,13 @@ Public Class frmUtiOccuMast
         If e.KeyChar = Chr(27) Then
             ' The mode is set to R before the refresh so that ctxtOccupationName_Validating skips
             ' its checks when Escape is pressed. KeyPreview lets the form see the key first.
+            Dim lcPrevCucat As String = mCucat
+            mlFormCleared = False
             mCucat = "R"
             RaiseEvent frmRefresh()
+            If Not mlFormCleared Then
+                mCucat = lcPrevCucat
+            End If
         End If
     End Sub
     Private Sub frmUtiOccuMast_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -342,6 +348,7 @@ Public Class frmUtiOccuMast
     Private Sub frmUtiOccuMast_frmRefresh() Handles Me.frmRefresh
         If XtraMessageBox.Show("Clear Form Details", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
             mCucat = "R"
+            mlFormCleared = True
             moLdcommFunc.LD_ClearControls(Me)
             moLdcommFunc.LD_EnableChange(Me, False)
             Dim loBarItems As Object
@@ -371,7 +378,7 @@ Public Class frmUtiOccuMast
             End If
             If Trim(Me.ctxtOccupationName.Text.Trim) <> Nothing Then
                 If IsNumeric(Me.ctxtOccupationName.Text.Trim.Substring(0, 1)) Then
-                    If Me.ctxtOccupationName.Text.Trim.Substring(0, 1) Then
+                    If Char.IsDigit(Me.ctxtOccupationName.Text.Trim.Chars(0)) Then
                         XtraMessageBox.Show("Master Name Cannot Start with Number", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Me.ctxtOccupationName.Focus()
                         Exit Sub
@@ -424,11 +431,11 @@ Public Class frmUtiOccuMast
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = "X"
         ElseIf msgReturn = vbCancel Then
             moLdcommFunc.LD_EnableChange(Me, True)
             ' On Cancel the fields stay open, and the code field is editable only when adding.
             Me.ntxtOccupationCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf msgReturn = vbNo Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
@@ -687,7 +694,7 @@ Public Class frmUtiOccuMast
             Exit Sub
         End If
         If IsNumeric(Me.ctxtOccupationName.Text.Trim.Substring(0, 1)) Then
-            If Me.ctxtOccupationName.Text.Trim.Substring(0, 1) Then
+            If Char.IsDigit(Me.ctxtOccupationName.Text.Trim.Chars(0)) Then
                 XtraMessageBox.Show("Master Name Cannot Start with Number", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.ctxtOccupationName.Focus()
                 Exit Sub
