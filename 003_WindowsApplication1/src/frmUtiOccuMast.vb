@@ -32,6 +32,7 @@ Public Class frmUtiOccuMast
     Dim objCmnFunctions As New LDcommonFunctions
     Dim pcOption As String
     Dim blnClosing As Boolean
+    Dim blnResetDone As Boolean
 
 
     ''' <summary>
@@ -44,11 +45,14 @@ Public Class frmUtiOccuMast
 
 
     Private Sub frmUtiOccuMast_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' Escape forces View mode and then runs the same path as the Reset button, including its
-        ' Yes/No prompt.
+        ' Escape switches to View mode for the Reset prompt and runs the same path as the Reset
+        ' button, including its Yes/No prompt. Answering No restores the previous mode.
         If e.KeyChar = Chr(27) Then
+            Dim lcPrevOption As String = pcOption
+            blnResetDone = False
             pcOption = "View"
             RaiseEvent ResetClicked()
+            If Not blnResetDone Then pcOption = lcPrevOption
         End If
     End Sub
     Public Sub New()
@@ -299,6 +303,7 @@ Public Class frmUtiOccuMast
     Private Sub Reset() Handles Me.ResetClicked
         If XtraMessageBox.Show("Do You Want To Reset ?", "Versys SmartLink - " & Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
             pcOption = "View"
+            blnResetDone = True
             objCmnFunctions.LD_ClearControls(Me)
             objCmnFunctions.LD_EnableChange(Me, False)
             For Each tlcButton As Object In brMainMenu.Items
@@ -328,7 +333,7 @@ Public Class frmUtiOccuMast
                 Else
                     If ctxtOccupationName.Text.Trim <> Nothing Then
                         If IsNumeric(ctxtOccupationName.Text.Trim.Substring(0, 1)) Then
-                            If CBool(ctxtOccupationName.Text.Trim.Substring(0, 1)) Then
+                            If Char.IsDigit(ctxtOccupationName.Text.Trim.Chars(0)) Then
                                 XtraMessageBox.Show("Occupation Name Should Not Start With No", "Versys SmartLink - " & Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 ctxtOccupationName.Focus()
                                 Exit Sub
@@ -405,7 +410,7 @@ Public Class frmUtiOccuMast
                 ' being added.
                 objCmnFunctions.LD_EnableChange(Me, True)
                 Me.ntxtOccupationCode.Enabled = IIf(pcOption = "Add", True, False)
-                pcOption = "Cancel"
+                If pcOption <> "Add" And pcOption <> "Edit" Then pcOption = "Cancel"
             ' "Cancel" discards the entry and returns to view mode on the focused grid row, or on
             ' the first row if no row is focused.
             Case DialogResult.Cancel
@@ -624,6 +629,9 @@ Public Class frmUtiOccuMast
     ''' This keeps the navigator position and the fields in step with the grid's data-source row.
     ''' </summary>
     Private Sub grVwUTIOccuMaster_FocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwUTIOccuMaster.FocusedRowChanged
+        If pcOption = "Add" Or pcOption = "Edit" Then
+            Exit Sub
+        End If
         Dim lnCurRowCount As Integer = grVwUTIOccuMaster.GetFocusedDataSourceRowIndex
         If lnCurRowCount >= 0 Then
             Me.DNFillDisplay.Position = lnCurRowCount
@@ -732,7 +740,7 @@ Public Class frmUtiOccuMast
             End If
 
             If ctxtOccupationName.Text.Trim <> "" AndAlso IsNumeric(ctxtOccupationName.Text.Trim.Substring(0, 1)) Then
-                If CBool(ctxtOccupationName.Text.Trim.Substring(0, 1)) Then
+                If Char.IsDigit(ctxtOccupationName.Text.Trim.Chars(0)) Then
                     XtraMessageBox.Show("Occupation Name Should Not Start With No", "Versys SmartLink - " & Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ctxtOccupationName.Focus()
                 End If
