@@ -53,9 +53,9 @@ Public Class frmUtiStateMast
     Private Sub frmUtiStateMast_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Select Case e.KeyChar
             Case ChrW(Keys.Escape) ' / ESC
-                ' The mode becomes R before the refresh prompt appears, so it stays R even if the
-                ' user answers No.
-                mCucat = "R"
+                ' Outside insert or update the mode becomes R before the refresh prompt appears.
+                ' During an entry the mode is kept unless the user answers Yes.
+                If mCucat <> "I" And mCucat <> "U" Then mCucat = "R"
                 RaiseEvent frmRefresh()
         End Select
     End Sub
@@ -398,10 +398,9 @@ Public Class frmUtiStateMast
 
             If Not ctxtStateName.Text.Trim = Nothing Then
                 If IsNumeric(ctxtStateName.Text.Trim.Substring(0, 1)) = True Then
-                    ' The first character is converted to Boolean, so any digit but 0 reads as
-                    ' True and is rejected. For example "5TH" is rejected, while "0ABC" gives
-                    ' False and passes this check.
-                    Dim loName As Boolean = ctxtStateName.Text.Trim.Substring(0, 1)
+                    ' The first character is tested as a digit, so any leading digit is
+                    ' rejected. For example "5TH" and "0ABC" are both rejected.
+                    Dim loName As Boolean = Char.IsDigit(ctxtStateName.Text.Trim, 0)
                     If loName = True Then
                         XtraMessageBox.Show("Master Name Cannot Start with Number", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         ctxtStateName.Focus()
@@ -459,14 +458,15 @@ Public Class frmUtiStateMast
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = "X"
 
         ElseIf lcresult = 7 Then '------> NO
 
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' This reads mCucat before the next line overwrites it, so the code field reopens only
-            ' when an insert was under way.
+            ' This reads mCucat, so the code field reopens only when an insert was under way.
+            ' An insert or update mode is kept so that a later save still sends it.
             ntxtStateCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
+            If mCucat <> "I" And mCucat <> "U" Then mCucat = "X"
         ElseIf lcresult = 2 Then '------> CANCEL
             ' Cancel discards the entry and redisplays the grid's focused row, or the first row if
             ' no data row is focused.
@@ -631,9 +631,9 @@ Public Class frmUtiStateMast
                     XtraMessageBox.Show("Master Name Contains Junk Characters", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ctxtStateName.Focus()
                 ElseIf IsNumeric(ctxtStateName.Text.Trim.Substring(0, 1)) = True Then
-                    ' This is the same digit-to-Boolean test as in Save: a name starting with 0
-                    ' gives False and raises no message here.
-                    Dim loCmpName As Boolean = ctxtStateName.Text.Trim.Substring(0, 1)
+                    ' This is the same digit test as in Save: a name starting with any digit
+                    ' raises the message here.
+                    Dim loCmpName As Boolean = Char.IsDigit(ctxtStateName.Text.Trim, 0)
                     If loCmpName = True Then
                         XtraMessageBox.Show("Master Name Cannot Start with Number", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         ctxtStateName.Focus()
