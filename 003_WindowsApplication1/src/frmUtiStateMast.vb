@@ -59,10 +59,9 @@ Public Class frmUtiStateMast
 
     Private Sub frmUtiStateMast_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is True, so Escape is seen here even when an editor has focus. mcoption is
-        ' set before the confirmation prompt in FormOnCancel.
+        ' set to cancel mode in FormOnCancel once the prompt is confirmed.
         If e.KeyChar = Chr(Keys.Escape) Then
             'If Escape key pressed, cancel the current operation
-            mcoption = CANCELCLICKED
             RaiseEvent OnUndo()                                         ' Raise the undo event 
         End If
     End Sub
@@ -348,6 +347,7 @@ Public Class frmUtiStateMast
                                 'for Not enable the form controls.
                                 LDCommonMethod.LD_EnableChange(Me, False)
                                 DNFillDisplay.Enabled = True
+                                mcoption = UNDOCLICKED
                             End If
                         End If
                     End If
@@ -355,10 +355,9 @@ Public Class frmUtiStateMast
 
             Case System.Windows.Forms.DialogResult.No
                 LDCommonMethod.LD_EnableChange(Me, True)
-                ' This is evaluated before mcoption is overwritten on the next line, so the code
-                ' field is re-enabled only when the pending change was an add.
+                ' mcoption keeps the pending mode, so the code field is re-enabled only when the
+                ' pending change was an add.
                 ntxtStateCode.Enabled = IIf(mcoption = ADDCLICKED, True, False)
-                mcoption = UNDOCLICKED
 
             Case System.Windows.Forms.DialogResult.Cancel
                 mcoption = UNDOCLICKED
@@ -510,6 +509,7 @@ Public Class frmUtiStateMast
             .ShowDialog(Me)
 
             If .pcBrowRetString = String.Empty Then
+                .Dispose()
                 Exit Sub
             End If
             GetDetails(frmsearch.pcBrowRetString)
@@ -518,6 +518,7 @@ Public Class frmUtiStateMast
             DNFillDisplay.Position = .pnNetPosition
             grVwUTIStateMaster.FocusedRowHandle = .pnNetPosition
         End With
+        frmsearch.Dispose()
     End Sub
 
     Private Sub FormOnFind() Handles Me.OnFind              'Function for search button
@@ -560,6 +561,7 @@ Public Class frmUtiStateMast
             DNFillDisplay.Position = frmsearch.pnNetPosition
             grVwUTIStateMaster.FocusedRowHandle = frmsearch.pnNetPosition
         End If
+        frmsearch.Dispose()
     End Sub
 
     Private Sub FormOnQuit() Handles Me.OnQuit                              'Quit Button function for screen closing
@@ -730,6 +732,7 @@ Public Class frmUtiStateMast
                 If frmBulkadd.pcutimastername <> "" Then
                     sender.Text = frmBulkadd.pcutimastername
                 End If
+                frmBulkadd.Dispose()
                 ' The grid is reloaded after the bulk dialog closes, whatever the dialog result.
                 FillGrid()
                 BindGrid()
