@@ -51,7 +51,6 @@ Public Class frmUtiTaxStMast
     Private Sub frmUtiTaxStMast_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Esc takes the same confirm-and-clear path as the Refresh action.
         If e.KeyChar() = Chr(Keys.Escape) Then
-            mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -361,6 +360,9 @@ Public Class frmUtiTaxStMast
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0)(0).ToString())
+                FillGrid()
+            Else
+                grConUTITaxMaster.DataSource = Nothing
             End If
         End If
     End Sub
@@ -386,7 +388,7 @@ Public Class frmUtiTaxStMast
             ' empty name.
             If (ctxtStatusName.Text.Trim <> Nothing) Then
                 If IsNumeric(ctxtStatusName.Text.Trim().Substring(0, 1)) = True Then
-                    If (ctxtStatusName.Text.Trim.Substring(0, 1)) = True Then
+                    If IsNumeric(ctxtStatusName.Text.Trim.Substring(0, 1)) = True Then
                         XtraMessageBox.Show("Master Name Cannot Start with Number", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         ctxtStatusName.Focus()
                         Exit Sub
@@ -458,13 +460,13 @@ Public Class frmUtiTaxStMast
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = "X"
 
         ElseIf lResult = DialogResult.No Then
             moLdcommFunc.LD_EnableChange(Me, True)
             ' Going back to editing reopens the code field only for inserts, matching the lock
             ' applied in Edit.
             ntxtStatusCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf lResult = DialogResult.Cancel Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
@@ -605,7 +607,7 @@ Public Class frmUtiTaxStMast
                 ctxtStatusName.Focus()
             Else
                 If (IsNumeric(ctxtStatusName.Text.Trim().Substring(0, 1)) = True) Then
-                    If (ctxtStatusName.Text.Trim.Substring(0, 1)) = True Then
+                    If IsNumeric(ctxtStatusName.Text.Trim.Substring(0, 1)) = True Then
                         XtraMessageBox.Show("Master Name Cannot Start with Number", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         ctxtStatusName.Focus()
                         Exit Sub
@@ -638,8 +640,8 @@ Public Class frmUtiTaxStMast
                     XtraMessageBox.Show("Code Cannot be Negative", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ntxtStatusCode.Focus()
                 Else
-                    ' A False result means the code is already used. The message has been shown
-                    ' and focus returned to the field.
+                    ' A False result means the code is already used or could not be checked. The
+                    ' message has been shown and focus returned to the field.
                     If TaxStatusCodeExist(ntxtStatusCode.Text) = False Then
                         ntxtStatusCode.Focus()
                         Exit Sub
@@ -685,9 +687,9 @@ Public Class frmUtiTaxStMast
     End Sub
 
     ''' <summary>
-    ''' Returns True when no row has this code, and False after warning when one does. The Integer
-    ''' parameter converts the masked text, e.g. "00042" becomes 42. Blank text is ruled out before
-    ''' the only call.
+    ''' Returns True when no row has this code, and False after warning when one does or the lookup
+    ''' fails. The Integer parameter converts the masked text, e.g. "00042" becomes 42. Blank text is
+    ''' ruled out before the only call.
     ''' </summary>
     Public Function TaxStatusCodeExist(ByVal nTaxStatusCode As Integer) As Boolean
         Dim lcErrStr As String = String.Empty
@@ -697,6 +699,11 @@ Public Class frmUtiTaxStMast
         lcstr &= " From tblUtiTaxStatusMast tblUtiTaxStatusMast "
         lcstr &= " Where tblUtiTaxStatusMast.nTaxstatusCode = " & nTaxStatusCode
         Dim dt As DataTable = LD_DataTable(lcstr, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
+        If Not ((lcErrStr.Trim.Substring(0, 2)) = "99") Then
+            XtraMessageBox.Show(lcErrStr.Substring(2).Trim(), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+            ntxtStatusCode.Focus()
+            Return False
+        End If
         If dt.Rows.Count > 0 Then
             XtraMessageBox.Show("Master Code Already Exist", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             ntxtStatusCode.Focus()
