@@ -145,7 +145,7 @@ Partial Class frmUtiTaxStMast
         Me.ntxtStatusCode.Properties.AutoHeight = False
         Me.ntxtStatusCode.Properties.Mask.EditMask = "d"
         Me.ntxtStatusCode.Properties.Mask.IgnoreMaskBlank = False
-        Me.ntxtStatusCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Simple
+        Me.ntxtStatusCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.ntxtStatusCode.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ntxtStatusCode.Properties.MaxLength = 5
         Me.ntxtStatusCode.Size = New System.Drawing.Size(67, 19)
