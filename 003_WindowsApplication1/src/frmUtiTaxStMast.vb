@@ -60,7 +60,6 @@ Public Class frmUtiTaxStMast
         ' Chr(27) is Escape. KeyPreview is on, so this fires even while an editor has focus, and
         ' Cancel still asks for confirmation.
         If e.KeyChar = Chr(27) Then
-            mcoption = mclsCancel
             RaiseEvent CancelClicked()
         End If
     End Sub
@@ -421,7 +420,7 @@ Public Class frmUtiTaxStMast
             Else
                 If ctxtStatusName.Text.Trim <> Nothing Then
                     If IsNumeric(ctxtStatusName.Text.Trim.Substring(0, 1)) Then
-                        If ctxtStatusName.Text.Trim.Substring(0, 1) Then
+                        If Char.IsDigit(ctxtStatusName.Text.Trim.Chars(0)) Then
                             Dim lcmsgButton As DialogResult
                             lcmsgButton = XtraMessageBox.Show(ClsMessages.CommonMessages.ValidatorMsg, gmsgCaption & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             ctxtStatusName.Focus()
@@ -496,6 +495,7 @@ Public Class frmUtiTaxStMast
                                     LDToolBar.LD_EnableDisableToolBar(brMainMenu, mclsToolBarSave)
                                     CommonFunctions.LD_EnableChange(Me, False)
                                     DNFillDisplay.Enabled = True
+                                    mcoption = mclsView
                                 End If
                             End If
                         End If
@@ -506,7 +506,6 @@ Public Class frmUtiTaxStMast
             CommonFunctions.LD_EnableChange(Me, True)
             ' Only an add may change the code, so the code editor is re-enabled only in Add mode.
             ntxtStatusCode.Enabled = IIf(mcoption = mclsAdd, True, False)
-            mcoption = mclsView
         ElseIf lcRes = vbCancel Then
             mcoption = mclsView
             CommonFunctions.LD_ClearControls(Me)
@@ -664,7 +663,7 @@ Public Class frmUtiTaxStMast
                     ctxtStatusName.Focus()
                 Else
                     If IsNumeric(ctxtStatusName.Text.Trim.Substring(0, 1)) Then
-                        If ctxtStatusName.Text.Trim.Substring(0, 1) Then
+                        If Char.IsDigit(ctxtStatusName.Text.Trim.Chars(0)) Then
                             Dim lcmsgButton As DialogResult
                             lcmsgButton = XtraMessageBox.Show(ClsMessages.CommonMessages.ValidatorMsg, gmsgCaption & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             ctxtStatusName.Focus()
@@ -712,7 +711,7 @@ Public Class frmUtiTaxStMast
         End If
     End Sub
 
-    Private Sub ctxtPersonalCode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtPersonalCode.KeyDown
+    Private Sub ctxtPersonalCode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtPersonalCode.KeyDown, ntxtStatusCode.KeyDown, ctxtStatusName.KeyDown
         Try
             If e.KeyCode = Keys.F1 Then
                 Select Case sender.Name
