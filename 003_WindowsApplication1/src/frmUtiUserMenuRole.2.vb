@@ -45,7 +45,7 @@ Partial Public Class frmUtiUserMenuRole
             lstrMsg = String.Empty
             lrs = oclsUser.getutiUserMenuRole(gstrlccode, 1, cmSelStr.Trim, gstrConString)
             llDS = funcDS(lrs, gstrConString)
-            If llDS.Rows.Count < 0 Then
+            If llDS.Rows.Count <= 0 Then
                 XtraMessageBox.Show(" *Control Information not registered in Master File.", Me.Text, MessageBoxButtons.OK)
                 Exit Sub
             End If
@@ -123,7 +123,7 @@ Partial Public Class frmUtiUserMenuRole
             cmstatus = ""
             cDisplayRecord()
             If cmSaveFlagStr = "" Then
-                LD_PositionString(DataSt.Rows(0).Item(0).ToString)
+                If DataSt.Rows.Count > 0 Then LD_PositionString(DataSt.Rows(0).Item(0).ToString)
             Else
                 LD_PositionString(cmSaveFlagStr)
             End If
