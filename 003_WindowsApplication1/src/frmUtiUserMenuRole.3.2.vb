@@ -26,10 +26,11 @@ Partial Public Class frmUtiUserMenuRole
         Dim lcQry As String = ""
         Try
             Dim lcChkdbarole As String = String.Empty
+            mCUserName = gcUserId.Trim
             lcQry = ""
             lcQry = lcQry & " Select Granted_Role as CROLECODE from Dba_Role_Privs Where Trim(Grantee) = '" & mCUserName.Trim.Replace("'", "''") & "' and granted_role='DBA' "
             moChkDBARole = GetDataTable(lcQry)
-            If moChkDBARole.Rows.Count < 0 Then
+            If moChkDBARole.Rows.Count = 0 Then
                 XtraMessageBox.Show("Only DBA can Delete the record", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                 Exit Sub
             End If
