@@ -39,6 +39,7 @@ Partial Public Class frmUtiUserMenuRole
         If lcapproved <> "Y" Then
             XtraMessageBox.Show("Selected Group Is not approved", Me.Text)
             leGroup.Focus()
+            e.Cancel = True
         End If
     End Sub
 
