@@ -71,6 +71,7 @@ Partial Public Class frmUtiUserMenuRole
             cmdCreateGroup.Dispose()
 
         Catch ex As Exception
+            pbuSplash.Dispose()
             Msg(ex, Me)
         End Try
     End Sub
@@ -302,6 +303,7 @@ Partial Public Class frmUtiUserMenuRole
             Dim userid As String = valobj.GetRecord(query, Variables.mastercon)
             If userid <> "" Then
                 DevExpress.XtraEditors.XtraMessageBox.Show(msgUserIDExists, Me.Text)
+                e.Cancel = True
                 ctxtUserID.Focus()
                 Exit Sub
             End If
