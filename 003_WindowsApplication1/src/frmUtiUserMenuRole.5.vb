@@ -130,7 +130,7 @@ Partial Public Class frmUtiUserMenuRole
     End Sub
 
     Private Sub leGroup_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles leGroup.Validating
-        If EditDocNo = "" Or sender.EditValue.Trim = "" Then Exit Sub
+        If EditDocNo = "" OrElse Convert.ToString(sender.EditValue).Trim = "" Then Exit Sub
 
         Dim lcSQL As String = ""
         Dim lcRes As String = ""
