@@ -74,7 +74,6 @@ Partial Public Class frmUtisubbrokerMast
         If e.KeyChar = Chr(Keys.Escape) Then
             ' Escape takes the same route as a refresh request, and the refresh asks for
             ' confirmation before clearing anything.
-            mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -427,6 +426,9 @@ Partial Public Class frmUtisubbrokerMast
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0)(0).ToString)
+                FillGrid()
+            Else
+                grConUTISubBroker.DataSource = Nothing
             End If
         Else
             Exit Sub
@@ -498,13 +500,13 @@ Partial Public Class frmUtisubbrokerMast
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = "X"
         ElseIf MessageBuilder = vbNo Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' IIf reads mCucat before the next line overwrites it with "X". Swapping the two lines
-            ' would always lock the code field. The code field is editable again only for an
+            ' IIf reads mCucat, which keeps its I or U value so the entry can continue. The code
+            ' field is editable again only for an
             ' insert.
             ntxtSubBrokerCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf MessageBuilder = vbCancel Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
