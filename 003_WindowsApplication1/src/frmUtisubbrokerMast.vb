@@ -58,7 +58,6 @@ Public Class frmUtisubbrokerMast
     ''' </summary>
     Private Sub frmUtisubbrokerMast_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(Keys.Escape) Then
-            pcMode = AT(68896)
             RaiseEvent CancelClick()
         End If
     End Sub
@@ -469,6 +468,7 @@ Public Class frmUtisubbrokerMast
                 ' reloaded.
                 FillDisplay(ntxtSubBrokerCode.Text)
                 FillGrid()
+                pcMode = AT(68896)
                 ldTBar.LD_EnableDisableToolBar(Me.brMainMenu, AT(71280))
                 ldCmF.LD_EnableChange(Me, False)
                 DNFillDisplay.Enabled = True
