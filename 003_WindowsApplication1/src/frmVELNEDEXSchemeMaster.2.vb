@@ -13,7 +13,7 @@ Public Class frmVELNEDEXSchemeMaster
     Private moLdcommFunc As New LDcommonFunctions
     ''' <summary>
     ''' Mode flag. I = insert, U = update, D = delete, R = refresh, X = after a Save prompt answered
-    ''' No or Cancel, and empty before any action. It is sent to the procedure as iuact and gates
+    ''' Cancel, and empty before any action. It is sent to the procedure as iuact and gates
     ''' the Leave checks, grid clicks and key navigation.
     ''' </summary>
     Private mCucat As String
@@ -48,9 +48,8 @@ Public Class frmVELNEDEXSchemeMaster
 
     Private Sub frmVELNEDEXSchemeMaster_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(Keys.Escape) Then
-            ' mCucat becomes R before the confirmation, so it stays R even when the user answers
-            ' No.
-            mCucat = "R"
+            ' mCucat becomes R in the refresh handler only when the user confirms, so answering
+            ' No keeps the current mode.
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -411,10 +410,9 @@ Public Class frmVELNEDEXSchemeMaster
         ElseIf lcvalue = vbNo Then
 
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' This reads mCucat before it is overwritten below, so the code field stays editable
-            ' only for an insert. After this, mCucat is X.
+            ' The code field stays editable only for an insert. mCucat keeps its mode so editing
+            ' continues.
             ctxtSchemeCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
 
         ElseIf lcvalue = vbCancel Then
             mCucat = "X"
@@ -651,6 +649,8 @@ Public Class frmVELNEDEXSchemeMaster
     End Sub
 
     Private Sub grVwSchemeMaster_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwSchemeMaster.FocusedRowChanged
+        ' While inserting or updating the navigator is disabled, so unsaved input is kept.
+        If (mCucat = "I" Or mCucat = "U") And Not DNFillDisplay.Enabled Then Exit Sub
         Dim intGridRow As Integer
         intGridRow = Me.grVwSchemeMaster.GetFocusedDataSourceRowIndex()
         If intGridRow >= 0 Then
