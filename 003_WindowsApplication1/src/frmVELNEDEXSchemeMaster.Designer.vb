@@ -87,7 +87,7 @@ Partial Class frmVELNEDEXSchemeMaster
         Me.ntxtSchemeCharges.Size = New System.Drawing.Size(199, 22)
         Me.ntxtSchemeCharges.StyleController = Me.stccTextController
         Me.ntxtSchemeCharges.TabIndex = 4
-        ConditionValidationRule1.ConditionOperator = DevExpress.XtraEditors.DXErrorProvider.ConditionOperator.LessOrEqual
+        ConditionValidationRule1.ConditionOperator = DevExpress.XtraEditors.DXErrorProvider.ConditionOperator.IsNotBlank
         ConditionValidationRule1.ErrorText = "This value can't be empty"
         ConditionValidationRule1.Value1 = Nothing
         Me.DxValidationProvider.SetValidationRule(Me.ntxtSchemeCharges, ConditionValidationRule1)
