@@ -184,7 +184,6 @@ Public Class frmVSign
         bool = False
         ' When boolsignature is True, the shown image is closed without being disposed.
         If boolsignature = True Then
-            Me.Close()
             Exit Sub
         End If
         If PictureEdit1.Image Is Nothing Then
@@ -193,8 +192,6 @@ Public Class frmVSign
             PictureEdit1.Image.Dispose()
             PictureEdit1.Image = Nothing
         End If
-
-        Me.Close()
 
     End Sub
 
@@ -236,7 +233,9 @@ Public Class frmVSign
                 If dt.Rows(i)("ImagepathForm").ToString.Trim <> "" Then
                     str = dt.Rows(i)("ImagepathForm").ToString.Trim
                     If str <> "" Then
+                        Dim oldIm As Image = PictureEdit1.Image
                         PictureEdit1.Image = Nothing
+                        If oldIm IsNot Nothing Then oldIm.Dispose()
                         Dim im As Image = System.Drawing.Image.FromFile(str)
                         PictureEdit1.Image = im
                     End If
@@ -246,7 +245,9 @@ Public Class frmVSign
                 If dt.Rows(i)("ImagepathDoc").ToString.Trim <> "" Then
                     str = dt.Rows(i)("ImagepathDoc").ToString.Trim
                     If str <> "" Then
+                        Dim oldIm As Image = PictureEdit1.Image
                         PictureEdit1.Image = Nothing
+                        If oldIm IsNot Nothing Then oldIm.Dispose()
                         Dim im As Image = System.Drawing.Image.FromFile(str)
                         PictureEdit1.Image = im
 
