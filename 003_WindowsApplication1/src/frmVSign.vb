@@ -35,7 +35,9 @@ Public Class frmVSign
     ''' </summary>
     Function loadimage(ByVal str As String, dtnew As DataTable, ByVal innertabname As String)
         Dim img As Image = Image.FromFile(str)
+        Dim oldimg As Image = Me.PictureEdit1.Image
         Me.PictureEdit1.Image = img
+        If oldimg IsNot Nothing AndAlso oldimg IsNot img Then oldimg.Dispose()
         Me.str = str
         dt = dtnew.Copy
 
@@ -48,7 +50,9 @@ Public Class frmVSign
     ''' </summary>
     Function loadoldimage(ByVal str As String, dtnew As DataTable)
         Dim img As Image = Image.FromFile(str)
+        Dim oldimg As Image = Me.PictureEdit1.Image
         Me.PictureEdit1.Image = img
+        If oldimg IsNot Nothing AndAlso oldimg IsNot img Then oldimg.Dispose()
         Me.str = str
         dt = dtnew.Copy
 
@@ -58,7 +62,9 @@ Public Class frmVSign
     ''' </summary>
     Function loadimagefromfile(ByVal lcfilepath As String)
         Dim img As Image = Image.FromFile(lcfilepath)
+        Dim oldimg As Image = Me.PictureEdit1.Image
         Me.PictureEdit1.Image = img
+        If oldimg IsNot Nothing AndAlso oldimg IsNot img Then oldimg.Dispose()
     End Function
     ''' <summary>
     ''' lcOption picks the image code: "Customer" gives CS, "AccountHolder" gives AH and "Repay"
@@ -77,7 +83,7 @@ Public Class frmVSign
                 sqlstr = ""
                 sqlstr = sqlstr & vbCrLf & "SELECT ldn_imagedata"
                 sqlstr = sqlstr & vbCrLf & " FROM tp_ldnl_ld_indim_dtls"
-                sqlstr += vbCrLf + " where ldn_imagecode='CS' and  ldn_CatNo = "
+                sqlstr += vbCrLf + " where ldn_imagecode='CS' and  ldn_CatNo = '"
                 sqlstr += CType(lnclnumber, String) + "'"
                 sqlstr = sqlstr & vbCrLf & " AND ldn_imagedata IS NOT NULL AND ldn_imageactive = 1 "
                 sqlstr = sqlstr & vbCrLf & " ORDER BY ldn_centerno, ldn_ecssubno, ldn_imagecode, ldn_imgno"
@@ -120,7 +126,7 @@ Public Class frmVSign
                     sqlstr = ""
                     sqlstr = sqlstr & vbCrLf & "SELECT ldn_imagedata"
                     sqlstr = sqlstr & vbCrLf & " FROM tp_ldnl_ld_indim_dtls"
-                    sqlstr += vbCrLf + " where ldn_imagecode='AH' and  ldn_CatNo = "
+                    sqlstr += vbCrLf + " where ldn_imagecode='AH' and  ldn_CatNo = '"
                     sqlstr += CType(lnclnumber, String) + "'"
                     sqlstr = sqlstr & vbCrLf & " AND ldn_imagedata IS NOT NULL AND ldn_imageactive = 1 "
                     sqlstr = sqlstr & vbCrLf & " ORDER BY ldn_centerno, ldn_ecssubno, ldn_imagecode, ldn_imgno"
@@ -154,7 +160,7 @@ Public Class frmVSign
                     sqlstr = ""
                     sqlstr = sqlstr & vbCrLf & "SELECT ldn_imagedata"
                     sqlstr = sqlstr & vbCrLf & " FROM tp_ldnl_ld_indim_dtls"
-                    sqlstr += vbCrLf + " where ldn_imagecode='RP' and  ldn_CatNo = "
+                    sqlstr += vbCrLf + " where ldn_imagecode='RP' and  ldn_CatNo = '"
                     sqlstr += CType(lnclnumber, String) + "'"
                     sqlstr = sqlstr & vbCrLf & " AND ldn_imagedata IS NOT NULL AND ldn_imageactive = 1 "
                     sqlstr = sqlstr & vbCrLf & " ORDER BY ldn_centerno, ldn_ecssubno, ldn_imagecode, ldn_imgno"
@@ -271,6 +277,7 @@ Public Class frmVSign
                 If dt.Rows(irow).Item("ldn_imageid").ToString.Trim <> "" Then
                     lcfilepath2 = dt.Rows(irow).Item("ldn_imageid").ToString.Trim
                     If lcfilepath2 <> "" Then
+                        If PictureEdit1.Image IsNot Nothing Then PictureEdit1.Image.Dispose()
                         PictureEdit1.Image = Nothing
                         img = Image.FromFile(lcfilepath2)
                         Me.PictureEdit1.Image = img
@@ -283,6 +290,7 @@ Public Class frmVSign
                 If dt.Rows(irow).Item("ldn_cmimageid").ToString.Trim <> "" Then
                     lcfilepath2 = dt.Rows(irow).Item("ldn_cmimageid").ToString.Trim
                     If lcfilepath2 <> "" Then
+                        If PictureEdit1.Image IsNot Nothing Then PictureEdit1.Image.Dispose()
                         PictureEdit1.Image = Nothing
                         img = Image.FromFile(lcfilepath2)
                         Me.PictureEdit1.Image = img
