@@ -38,12 +38,12 @@ Public Class frmVerifyPAN
 
     Private Sub frmPanVerify_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
         If mvarPan = "" Then
-            If pParam.ShowDialog = True Then
+            If pParam.Enabled = True Then
                 pParam.Focus()
             End If
         Else
-            If gcutiForm.mvarPan.Text = True Then
-                gcutiForm.mvarPan.Close()
+            If gcutiForm.mvarPan.Enabled = True Then
+                gcutiForm.mvarPan.Focus()
             End If
         End If
     End Sub
