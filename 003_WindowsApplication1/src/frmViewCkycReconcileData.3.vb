@@ -99,8 +99,9 @@ Partial Public Class frmViewCkycReconcileData
         ' DBNull cell text is left undrawn.
         If IsDBNull(e.CellText) Then Exit Sub
 
-        Dim brush As SolidBrush = New SolidBrush(e.Appearance.ForeColor)
-        e.Graphics.DrawString(e.CellText, e.Appearance.Font, brush, e.Bounds)
+        Using brush As SolidBrush = New SolidBrush(e.Appearance.ForeColor)
+            e.Graphics.DrawString(e.CellText, e.Appearance.Font, brush, e.Bounds)
+        End Using
     End Sub
 
     Private Function GetCCMDetailQuery() As String
@@ -118,8 +119,9 @@ Partial Public Class frmViewCkycReconcileData
         ' match is trimmed but case-sensitive: "ABC " equals "ABC", but "abc" does not.
         If (row(e.Row.Properties.FieldName).ToString.Trim.Equals(e.CellText.Trim) = False) Then
             ' Shades from the cell's own back colour at the left edge to red at the right edge.
-            Dim radGradientBrush As System.Drawing.Drawing2D.LinearGradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(e.Bounds, e.Appearance.BackColor, Color.Red, System.Drawing.Drawing2D.LinearGradientMode.Horizontal)
-            e.Graphics.FillRectangle(radGradientBrush, e.Bounds)
+            Using radGradientBrush As System.Drawing.Drawing2D.LinearGradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(e.Bounds, e.Appearance.BackColor, Color.Red, System.Drawing.Drawing2D.LinearGradientMode.Horizontal)
+                e.Graphics.FillRectangle(radGradientBrush, e.Bounds)
+            End Using
 
             DrawCellText(e)
         End If
