@@ -335,7 +335,7 @@ Partial Class frmViewCkycReconcileData
         '
         Me.rwCCMMotherName.Name = "rwCCMMotherName"
         Me.rwCCMMotherName.Properties.Caption = "Mother Name"
-        Me.rwCCMMotherName.Properties.FieldName = "Prefix"
+        Me.rwCCMMotherName.Properties.FieldName = "MotherName"
         '
         'rwCCMGender
         '
@@ -787,7 +787,7 @@ Partial Class frmViewCkycReconcileData
         '
         Me.EditorRow16.Name = "EditorRow16"
         Me.EditorRow16.Properties.Caption = "Mother Name"
-        Me.EditorRow16.Properties.FieldName = "Prefix"
+        Me.EditorRow16.Properties.FieldName = "MotherName"
         '
         'EditorRow17
         '
