@@ -1,4 +1,5 @@
 Imports DevExpress.XtraGrid.Views.Grid
+Imports DevExpress.XtraGrid.Views.Grid.ViewInfo
 Imports DevExpress.XtraEditors
 
 Public Class frmViewReport
@@ -8,6 +9,7 @@ Public Class frmViewReport
     Dim IsExiting As Boolean = False
 
     Private Sub frmViewReport_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z AndAlso (e.Modifiers <> Keys.None OrElse Me.ColorPickEdit1.ContainsFocus) Then Exit Sub
         If e.KeyCode = Keys.F1 Then
             ' Keys pick a grid row by position, not by id: F1 reads row 0, F12 row 11 and A to F
             ' rows 12 to 17. The id passed on is whatever sits in that row's hidden first column,
@@ -169,8 +171,10 @@ Public Class frmViewReport
 
     Private Sub grvwReport_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grvwReport.DoubleClick
         Try
-            ' Uses the focused row, so the chosen item is the one under the cursor rather than a
-            ' fixed position.
+            ' Acts only when a row cell is under the cursor, then uses the focused row (that clicked
+            ' row) rather than a fixed position.
+            Dim hi As GridHitInfo = grvwReport.CalcHitInfo(grvwReport.GridControl.PointToClient(Control.MousePosition))
+            If hi.HitTest <> GridHitTest.RowCell Then Return
             mnMenuIndex = grvwReport.GetRowCellValue(grvwReport.FocusedRowHandle, grvwReport.Columns(0))
             Dim frmcomrpt As New frmcomrpt
             frmcomrpt.MdiParent = frmMenu
