@@ -66,7 +66,9 @@ Public Class frmViewSign
     End Sub
 
     Private Sub btnmin_Click(sender As Object, e As EventArgs) Handles btnmin.Click
-        AxImgEdit1.Zoom = AxImgEdit1.Zoom - 25
+        If AxImgEdit1.Zoom - 25 > 0 Then
+            AxImgEdit1.Zoom = AxImgEdit1.Zoom - 25
+        End If
         AxImgEdit1.Display()
     End Sub
 
