@@ -63,8 +63,10 @@ Public Class frmViewSign
     End Sub
 
     Private Sub btnmin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnmin.Click
-        ' No lower limit: from 50, two clicks reach 0.
-        AxImgEdit1.Zoom = AxImgEdit1.Zoom - 25
+        ' Zoom stays above 0: a step is taken only when it leaves a positive value.
+        If AxImgEdit1.Zoom > 25 Then
+            AxImgEdit1.Zoom = AxImgEdit1.Zoom - 25
+        End If
         AxImgEdit1.Display()
     End Sub
 
