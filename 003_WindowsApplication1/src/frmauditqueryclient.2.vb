@@ -262,6 +262,7 @@ Public Class frmauditqueryclient
                 finalquery = ""
                 ltnewtable = Nothing
                 If lcdtTable Is Nothing Then
+                    fm.Dispose()
                     Exit Sub
                 End If
                 If lcdtTable.Rows.Count > 0 Then
@@ -460,8 +461,8 @@ Public Class frmauditqueryclient
         End If
     End Sub
     ''' <summary>
-    ''' Sets mncomclno and fills the field list. If no field matches, the previous data source stays
-    ''' in place.
+    ''' Sets mncomclno and fills the field list. If no field matches, the field list is left
+    ''' empty.
     ''' </summary>
     Private Sub LoadFieldList()
         Dim lcQuery As String
@@ -480,6 +481,7 @@ Public Class frmauditqueryclient
             If ctxtClientCode.Text.Trim = "" Then
                 Exit Sub
             End If
+            grConFieldList.DataSource = Nothing
             lcQuery = "Select ncommonclientnumber from tblclmast where trim(tblclmast.cclientcode)='" & ctxtClientCode.Text.Trim.Replace("'", "''") & "'"
 
             lvClass = New clsValidate
@@ -586,7 +588,7 @@ Public Class frmauditqueryclient
             msErrMsg = ""
             Mstrquery = "Select CCLIENTNAME from tblclmast where cclientcode = '" & Me.ctxtClientCode.Text.Trim.Replace("'", "''") & "'"
             Dim lcDtTable As DataTable = LD_DataTable(Mstrquery, gcUserId, gcUserPass, gcDataString(0), msErrMsg)
-            If lcDtTable.Rows.Count > 0 Then
+            If lcDtTable IsNot Nothing AndAlso lcDtTable.Rows.Count > 0 Then
                 ctxtClientName.Text = lcDtTable.Rows(0)("CCLIENTNAME").ToString.Trim
                 Exit Sub
             Else
