@@ -257,7 +257,7 @@ Public Class frmauditqueryclient
                     Dim pcFieldValue As String = ""
                     Dim pcDescValue As String = ""
                     Dim pcDescSql As String = ""
-                    For irow As Integer = 0 To dtcheckverificationDetl.Rows.Count - 1
+                    For irow As Integer = 0 To If(dtcheckverificationDetl Is Nothing, -1, dtcheckverificationDetl.Rows.Count - 1)
                         For icol As Integer = 0 To dtcheckverificationDetl.Columns.Count - 1
                             If dtcheckverificationDetl.Columns(icol).Caption = "" Or dtcheckverificationDetl.Columns(icol).Caption = "" Then
                                 pcFieldName = ""
@@ -482,6 +482,10 @@ Public Class frmauditqueryclient
             Logger.WriteLog(LogCategory.Debug, pcSQlStmt)
         End If
         dtcheckverificationDetl = CreateDataTable(pcSQlStmt, gStrDbConn, gnUnauditDbType, garrDbProvider(0), pcErr, gnTestFlg)
+        If dtcheckverificationDetl Is Nothing OrElse dtcheckverificationDetl.Rows.Count = 0 Then
+            ddpfromdt.Focus()
+            Exit Sub
+        End If
         Dim pnVal As Integer = CInt(dtcheckverificationDetl.Rows(0).Item("pnVal"))
         If pnVal > 12 Then
             Dim result As DialogResult = XtraMessageBox.Show("Date Range Exceeded for Client-wise Audit!" & Chr(13) & Chr(10) & "Number of Maximum Months allowed is 12 months", vbOK & "-" & Me.Text)
@@ -548,7 +552,7 @@ Public Class frmauditqueryclient
             pcSQlStmt = ""
             pcSQlStmt = pcSQlStmt & "  SELECT v.*"
             pcSQlStmt = pcSQlStmt & "  FROM myclient v "
-            pcSQlStmt = pcSQlStmt & "  WHERE nclientid = " & pcAuditType
+            pcSQlStmt = pcSQlStmt & "  WHERE nclientid = " & pnClientID
             pcSQlStmt = pcSQlStmt & " and nvl(ncancelno, 0) = 0 and nvl(cBinFo,'0')='Y'"
 
             If gnTestFlg = 1 Then
