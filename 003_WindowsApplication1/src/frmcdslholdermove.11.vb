@@ -33,7 +33,7 @@ Partial Public Class frmcdslholdermove
                 lsGetSql = lsGetSql & " ,thpfrrefid,thpfrcountry,thpfrstate" & vbCrLf
                 lsGetSql = lsGetSql & " ,thpoliticalconn,thkraresproof,thkraresstatus,thpancopyattached" & vbCrLf
                 lsGetSql = lsGetSql & " ,thpanexempted,thgender,thkraipvdt,thkranetworthdt,thkracorraddproofdt,thpfraddproofdt,kra2AcHolderTypeFlag, sh_AcHolderType, sh_AcTypeCentralKyc, sh_fatherSpouseFlag, sh_fatherSpousePrefix, sh_regOfIncorpCntry, sh_cntryOfRes, sh_identificationType, sh_taxIdNumber, sh_TINIssuingCountry, sh_fhkrapermanentaddresstype, sh_corraddresstype, sh_riskCategory, sh_ipvinitbranch, sh_ipvinitempcode, sh_kycDeclarationDate, sh_kycDeclarationPlace, shgenmothername, SHckycidnumber, shckycidproof,shEID, ldfhnameaspanno,  shfnameaspan , shmnameaspan, shlnameaspan,shrelid, shvid, shkrastatus, shkraupdatedate, shkraupdatetype, shcustflag, shmodiflag" & vbCrLf
-                lsGetSql = lsGetSql & "  ,THIncomedate" & vbCrLf
+                lsGetSql = lsGetSql & "  ,THIncomedate,fhfatname" & vbCrLf
                 lsGetSql = lsGetSql & " from ld_LdKycDetails" & vbCrLf
                 ' The same client number is matched against all three holder key columns. A row is
                 ' found only when fhkrano, shkrano and thkrano all equal ccomclno.
@@ -63,7 +63,7 @@ Partial Public Class frmcdslholdermove
                 lsGetSql = lsGetSql & " ,thpfrrefid,thpfrcountry,thpfrstate" & vbCrLf
                 lsGetSql = lsGetSql & " ,thpoliticalconn,thkraresproof,thkraresstatus,thpancopyattached,thpanexempted" & vbCrLf
                 lsGetSql = lsGetSql & " ,thkraipvdate,thkranetworthdt,thkracorraddproofdt,thpfraddproofdt,kra2AcHolderTypeFlag,sh_AcHolderType, sh_AcTypeCentralKyc, sh_fatherSpouseFlag, sh_fatherSpousePrefix, sh_regOfIncorpCntry, sh_cntryOfRes, sh_identificationType, sh_taxIdNumber, sh_TINIssuingCountry, sh_fhkrapermanentaddresstype, sh_corraddresstype, sh_riskCategory, sh_ipvinitbranch, sh_ipvinitempcode, sh_kycDeclarationDate, sh_kycDeclarationPlace, shgenmothername, SHckycidnumber, shckycidproof,shEID, ldfhnameaspanno, shfnameaspan , shmnameaspan, shlnameaspan,shrelid, shvid, shkrastatus, shkraupdatedate, shkraupdatetype, shcustflag, shmodiflag" & vbCrLf
-                lsGetSql = lsGetSql & "  ,THIncomedate,fhkragender" & vbCrLf
+                lsGetSql = lsGetSql & "  ,THIncomedate,fhkragender,fhfatname" & vbCrLf
                 lsGetSql = lsGetSql & " from ld_LdKycDetails" & vbCrLf
                 lsGetSql = lsGetSql & " where fhkrano = '" & funSqlText(ccomclno) & "'" & vbCrLf
                 lsGetSql = lsGetSql & " and shkrano = '" & funSqlText(ccomclno) & "'" & vbCrLf
@@ -386,7 +386,7 @@ Partial Public Class frmcdslholdermove
                 lsGetSql = lsGetSql & " ,shkrapanattached,shkrapanexemp,shkragender,shkranetworth" & vbCrLf
                 lsGetSql = lsGetSql & " ,shkracorraddressstate, shkramailingaddress,shkraipvdate" & vbCrLf
                 lsGetSql = lsGetSql & " ,shkranetworthdt,shkracorraddproofdt,shkrapfraddproofdt,kra2AcHolderTypeFlag, sh_AcHolderType, sh_AcTypeCentralKyc, sh_fatherSpouseFlag, sh_fatherSpousePrefix, sh_regOfIncorpCntry, sh_cntryOfRes, sh_identificationType, sh_taxIdNumber, sh_TINIssuingCountry, sh_fhkrapermanentaddresstype, sh_corraddresstype, sh_riskCategory, sh_ipvinitbranch, sh_ipvinitempcode, sh_kycDeclarationDate, sh_kycDeclarationPlace, shgenmothername, SHckycidnumber, shckycidproof ,shEID, ldshnameaspanno, shfnameaspan , shmnameaspan, shlnameaspan,shrelid, shvid, shkrastatus, shkraupdatedate, shkraupdatetype, shcustflag, shmodiflag" & vbCrLf
-                lsGetSql = lsGetSql & "   ,SHIncomedate" & vbCrLf
+                lsGetSql = lsGetSql & "   ,SHIncomedate,fhkraregno,fhkraothernationality,fhfatname" & vbCrLf
                 lsGetSql = lsGetSql & " from ld_LdKycDetails" & vbCrLf
                 lsGetSql = lsGetSql & " where fhkrano = '" & funSqlText(ccomclno) & "'" & vbCrLf
                 lsGetSql = lsGetSql & " and shkrano = '" & funSqlText(ccomclno) & "'" & vbCrLf
@@ -401,7 +401,7 @@ Partial Public Class frmcdslholdermove
                 lsGetSql = lsGetSql & " ,shkranationality,shkraoccupation,shkrapanexmpcatg,shkrapanid,shkrapfraddproof" & vbCrLf
                 lsGetSql = lsGetSql & "  ,shkrapfrrefid,shkrapfrcountry,shkrapfrstate,shkrapoliticalconn,shkraresproof,shkraresstatus" & vbCrLf
                 lsGetSql = lsGetSql & " ,shkrapanattached,shkrapanexemp,shkragender,shkranetworth" & vbCrLf
-                lsGetSql = lsGetSql & " ,shkracorraddressstate,shkramailingaddress,shkraipvdate" & vbCrLf
+                lsGetSql = lsGetSql & " ,shkracorraddressstate,shkramailingaddress,shkraipvdate,SHIncomedate,fhkraregno,fhkraothernationality,fhfatname" & vbCrLf
                 lsGetSql = lsGetSql & " ,shkranetworthdt,shkracorraddproofdt,shkrapfraddproofdt,kra2AcHolderTypeFlag, sh_AcHolderType, sh_AcTypeCentralKyc, sh_fatherSpouseFlag, sh_fatherSpousePrefix, sh_regOfIncorpCntry, sh_cntryOfRes, sh_identificationType, sh_taxIdNumber, sh_TINIssuingCountry, sh_fhkrapermanentaddresstype, sh_corraddresstype, sh_riskCategory, sh_ipvinitbranch, sh_ipvinitempcode, sh_kycDeclarationDate, sh_kycDeclarationPlace, shgenmothername, SHckycidnumber, shckycidproof,shEID, ldshnameaspanno, shfnameaspan , shmnameaspan, shlnameaspan,shrelid, shvid, shkrastatus, shkraupdatedate, shkraupdatetype, shcustflag, shmodiflag" & vbCrLf
                 lsGetSql = lsGetSql & " from ld_LdKycDetails" & vbCrLf
                 lsGetSql = lsGetSql & " where fhkrano = '" & funSqlText(ccomclno) & "'" & vbCrLf
@@ -421,11 +421,11 @@ Partial Public Class frmcdslholdermove
                 If rsMaxKrano.Rows.Count > 0 Then
                     ' Fills the second holder's controls from the single row returned by the
                     ' second read.
-                    loUsrKRADetails.ctxtshkraadharno.Properties.AccessibleDescription = rsMaxKrano.Rows(0)("fhkraadharno").ToString.Trim
-                    loUsrKRADetails.ctxtshkraadharno.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("fhkraadharno").ToString.Trim, "Text")
-                    loUsrKRADetails.ntxtshkranetworth.Text = rsMaxKrano.Rows(0)("fhkranetworth").ToString.Trim
+                    loUsrKRADetails.ctxtshkraadharno.Properties.AccessibleDescription = rsMaxKrano.Rows(0)("shkraadharno").ToString.Trim
+                    loUsrKRADetails.ctxtshkraadharno.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("shkraadharno").ToString.Trim, "Text")
+                    loUsrKRADetails.ntxtshkranetworth.Text = rsMaxKrano.Rows(0)("shkranetworth").ToString.Trim
                     loUsrKRADetails.ctxtshkraregno.Text = rsMaxKrano.Rows(0)("fhkraregno").ToString.Trim
-                    loUsrKRADetails.ctxtshkraotheroccup.Text = rsMaxKrano.Rows(0)("fhkraoccupationother").ToString.Trim
+                    loUsrKRADetails.ctxtshkraotheroccup.Text = rsMaxKrano.Rows(0)("shkraoccupationother").ToString.Trim
                     loUsrKRADetails.ctxtshkrafathername.Text = rsMaxKrano.Rows(0)("shkrafathername").ToString.Trim
                     ' A stored gsNotInUse marker is shown as an empty box rather than as the
                     ' marker text. The same rule applies to the other phone and fax fields below.
@@ -435,11 +435,11 @@ Partial Public Class frmcdslholdermove
                     loUsrKRADetails.ctxtshkramobile.Text = IIf(rsMaxKrano.Rows(0)("shkramobile").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("shkramobile").ToString.Trim)
                     loUsrKRADetails.ctxtshkraofficeno.Text = IIf(rsMaxKrano.Rows(0)("shkraofficeno").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("shkraofficeno").ToString.Trim)
                     loUsrKRADetails.ctxtshkrafax.Text = IIf(rsMaxKrano.Rows(0)("shkrafax").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("shkrafax").ToString.Trim)
-                    loUsrKRADetails.ctxtshkraIPVPersonname.Text = rsMaxKrano.Rows(0)("fhkraipvpersonname").ToString.Trim
-                    loUsrKRADetails.ctxtshkraIPVDesignation.Text = rsMaxKrano.Rows(0)("fhkraipvdesignation").ToString.Trim
-                    loUsrKRADetails.ctxtshkraIPVOrgname.Text = rsMaxKrano.Rows(0)("fhkraipvorgname").ToString.Trim
-                    loUsrKRADetails.ctxtshkracorrstateother.Text = rsMaxKrano.Rows(0)("fhkracorrstateother").ToString.Trim
-                    loUsrKRADetails.ctxtshkrapfrstateother.Text = rsMaxKrano.Rows(0)("fhkrapfrstateother").ToString.Trim
+                    loUsrKRADetails.ctxtshkraIPVPersonname.Text = rsMaxKrano.Rows(0)("shkraipvpersonname").ToString.Trim
+                    loUsrKRADetails.ctxtshkraIPVDesignation.Text = rsMaxKrano.Rows(0)("shkraipvdesignation").ToString.Trim
+                    loUsrKRADetails.ctxtshkraIPVOrgname.Text = rsMaxKrano.Rows(0)("shkraipvorgname").ToString.Trim
+                    loUsrKRADetails.ctxtshkracorrstateother.Text = rsMaxKrano.Rows(0)("shkracorrstateother").ToString.Trim
+                    loUsrKRADetails.ctxtshkrapfrstateother.Text = rsMaxKrano.Rows(0)("shkrapfrstateother").ToString.Trim
                     loUsrKRADetails.leshkraannualincome.EditValue = rsMaxKrano.Rows(0)("shkraannualincome").ToString.Trim
                     loUsrKRADetails.leshkraannualincome.Text = rsMaxKrano.Rows(0)("shkraannualincome").ToString.Trim
                     loUsrKRADetails.leshkracorrcountry.EditValue = rsMaxKrano.Rows(0)("shkracorrcountry").ToString.Trim
@@ -447,15 +447,15 @@ Partial Public Class frmcdslholdermove
                     loUsrKRADetails.leshkracorraddproof.EditValue = rsMaxKrano.Rows(0)("shkracorraddproof").ToString.Trim
                     loUsrKRADetails.leshkracorraddproof.Text = rsMaxKrano.Rows(0)("shkracorraddproof").ToString.Trim
                     If loUsrKRADetails.leshkracorraddproof.Text.Trim = "ADHAR" Then
-                        loUsrKRADetails.ctxtshkracorrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("fhkracorrrefid").ToString.Trim, "Text")
+                        loUsrKRADetails.ctxtshkracorrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("shkracorrrefid").ToString.Trim, "Text")
                     Else
-                        loUsrKRADetails.ctxtshkracorrrefid.Text = rsMaxKrano.Rows(0)("fhkracorrrefid").ToString.Trim
+                        loUsrKRADetails.ctxtshkracorrrefid.Text = rsMaxKrano.Rows(0)("shkracorrrefid").ToString.Trim
                     End If
                     ' For code "90" the proof type is checked again, this time through EditValue
                     ' rather than Text. EditValue must not be Nothing here, or ToString throws.
                     If gaClientInfo(16) = "90" Then
                         If loUsrKRADetails.leshkracorraddproof.EditValue.ToString.Trim = "ADHAR" Then
-                            loUsrKRADetails.ctxtshkracorrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("fhkracorrrefid").ToString.Trim, "Text")
+                            loUsrKRADetails.ctxtshkracorrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("shkracorrrefid").ToString.Trim, "Text")
                         End If
                     End If
                     loUsrKRADetails.leshkracorrstate.EditValue = rsMaxKrano.Rows(0)("shkracorraddressstate").ToString.Trim
@@ -477,13 +477,13 @@ Partial Public Class frmcdslholdermove
                     loUsrKRADetails.leshkrapfraddproof.EditValue = rsMaxKrano.Rows(0)("shkrapfraddproof").ToString.Trim
                     loUsrKRADetails.leshkrapfraddproof.Text = rsMaxKrano.Rows(0)("shkrapfraddproof").ToString.Trim
                     If loUsrKRADetails.leshkrapfraddproof.Text.Trim = "ADHAR" Then
-                        loUsrKRADetails.ctxtshkrapfrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("fhkraPFRrefid").ToString.Trim, "Text")
+                        loUsrKRADetails.ctxtshkrapfrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("shkrapfrrefid").ToString.Trim, "Text")
                     Else
-                        loUsrKRADetails.ctxtshkrapfrrefid.Text = rsMaxKrano.Rows(0)("fhkraPFRrefid").ToString.Trim
+                        loUsrKRADetails.ctxtshkrapfrrefid.Text = rsMaxKrano.Rows(0)("shkrapfrrefid").ToString.Trim
                     End If
                     If gaClientInfo(16) = "90" Then
                         If loUsrKRADetails.leshkrapfraddproof.EditValue.ToString.Trim = "ADHAR" Then
-                            loUsrKRADetails.ctxtshkrapfrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("fhkraPFRrefid").ToString.Trim, "Text")
+                            loUsrKRADetails.ctxtshkrapfrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("shkrapfrrefid").ToString.Trim, "Text")
                         End If
                     End If
                     loUsrKRADetails.leshkrapfrcountry.EditValue = rsMaxKrano.Rows(0)("shkrapfrcountry").ToString.Trim
@@ -563,34 +563,34 @@ Partial Public Class frmcdslholdermove
 
                     loUsrKRADetails.ctxtshGenmothername.Text = rsMaxKrano.Rows(0)("shgenmothername").ToString.Trim
 
-                    loUsrKRADetails.ctxtckycno2.Text = rsMaxKrano.Rows(0)("fhkckycidnumber").ToString.Trim
+                    loUsrKRADetails.ctxtckycno2.Text = rsMaxKrano.Rows(0)("SHckycidnumber").ToString.Trim
 
-                    loUsrKRADetails.leshckycidproof.EditValue = rsMaxKrano.Rows(0)("fhkckycidproof").ToString.Trim
-                    loUsrKRADetails.leshckycidproof.Text = rsMaxKrano.Rows(0)("fhkckycidproof").ToString.Trim
+                    loUsrKRADetails.leshckycidproof.EditValue = rsMaxKrano.Rows(0)("shckycidproof").ToString.Trim
+                    loUsrKRADetails.leshckycidproof.Text = rsMaxKrano.Rows(0)("shckycidproof").ToString.Trim
 
-                    loUsrKRADetails.ctxtshkraEID.Text = rsMaxKrano.Rows(0)("fhkraeduchold").ToString.Trim
-                    loUsrKRADetails.ctxtldshnameasperPAN.Text = rsMaxKrano.Rows(0)("ldfhnaspanno").ToString.Trim
+                    loUsrKRADetails.ctxtshkraEID.Text = rsMaxKrano.Rows(0)("shEID").ToString.Trim
+                    loUsrKRADetails.ctxtldshnameasperPAN.Text = rsMaxKrano.Rows(0)("ldshnameaspanno").ToString.Trim
 
-                    loUsrKRADetails.ctxtshfnameaspan.Text = rsMaxKrano.Rows(0)("fhfnameaspan").ToString.Trim
-                    loUsrKRADetails.ctxtshmnameaspan.Text = rsMaxKrano.Rows(0)("fhmnameaspan").ToString.Trim
-                    loUsrKRADetails.ctxtshlnameaspan.Text = rsMaxKrano.Rows(0)("fhlnameaspan").ToString.Trim
+                    loUsrKRADetails.ctxtshfnameaspan.Text = rsMaxKrano.Rows(0)("shfnameaspan").ToString.Trim
+                    loUsrKRADetails.ctxtshmnameaspan.Text = rsMaxKrano.Rows(0)("shmnameaspan").ToString.Trim
+                    loUsrKRADetails.ctxtshlnameaspan.Text = rsMaxKrano.Rows(0)("shlnameaspan").ToString.Trim
 
-                    loUsrKRADetails.ctxtShRelId.Text = rsMaxKrano.Rows(0)("fhkrarelid").ToString.Trim
-                    loUsrKRADetails.ctxtshkravid.Text = rsMaxKrano.Rows(0)("fhkravid").ToString.Trim
-                    loUsrKRADetails.ctxt2ndHolderKrastatus.Text = rsMaxKrano.Rows(0)("fhkrastatus").ToString.Trim
+                    loUsrKRADetails.ctxtShRelId.Text = rsMaxKrano.Rows(0)("shrelid").ToString.Trim
+                    loUsrKRADetails.ctxtshkravid.Text = rsMaxKrano.Rows(0)("shvid").ToString.Trim
+                    loUsrKRADetails.ctxt2ndHolderKrastatus.Text = rsMaxKrano.Rows(0)("shkrastatus").ToString.Trim
 
                     loUsrKRADetails.ddpSHIncomedate.Text = IIf(IsDBNull(rsMaxKrano.Rows(0)("shIncomedate")), gdDefaultNullDate, rsMaxKrano.Rows(0)("shIncomedate"))
 
-                    loUsrKRADetails.leshkraupdatetype.EditValue = rsMaxKrano.Rows(0)("fhkraupdatetype").ToString.Trim
-                    loUsrKRADetails.leshkraupdatetype.Text = rsMaxKrano.Rows(0)("fhkraupdatetype").ToString.Trim
+                    loUsrKRADetails.leshkraupdatetype.EditValue = rsMaxKrano.Rows(0)("shkraupdatetype").ToString.Trim
+                    loUsrKRADetails.leshkraupdatetype.Text = rsMaxKrano.Rows(0)("shkraupdatetype").ToString.Trim
 
-                    If rsMaxKrano.Rows(0)("fhkracustflag").ToString.Trim = "1" Then
+                    If rsMaxKrano.Rows(0)("shcustflag").ToString.Trim = "1" Then
                         loUsrKRADetails.chkshkracustomer.Checked = True
                     Else
                         loUsrKRADetails.chkshkracustomer.Checked = False
                     End If
 
-                    If rsMaxKrano.Rows(0)("fhkramodiflag").ToString.Trim = "1" Then
+                    If rsMaxKrano.Rows(0)("shmodiflag").ToString.Trim = "1" Then
                         loUsrKRADetails.chkshkramodified.Checked = True
                     Else
                         loUsrKRADetails.chkshkramodified.Checked = False
@@ -601,11 +601,11 @@ Partial Public Class frmcdslholdermove
             ' The second table is released before the third read reuses the variable.
             rsMaxKrano = Nothing
 
-            ' Third read. In modify mode the column list adds phone, fax and mailing fields that
-            ' the new-record list does not select.
+            ' Third read. In modify mode the column list adds mailing fields that the new-record
+            ' list does not select.
             If mbmodifyrecord = False Then
                 lsGetSql = ""
-                lsGetSql = lsGetSql & " select thkraentity ,thkraadharno,thkranetworth" & vbCrLf
+                lsGetSql = lsGetSql & " select thkraentity ,thkraadharno,thkranetworth,thkrafathername,thkraisdno,thkrastdno,thkraresidence,thkramobile,thkraofficeno,thkrafaxno,THIncomedate,fhfatname" & vbCrLf
                 lsGetSql = lsGetSql & " ,thkraregno,thkraoccupationother,thkraipvpersonname,thkraipvdesignation,thkraipvorgname" & vbCrLf
                 lsGetSql = lsGetSql & " ,thkracorrstateother,thkrapfrstateother,thkraannualincome" & vbCrLf
                 lsGetSql = lsGetSql & " ,thkracorrcountry,thkracorraddproof,thkracorrrefid,thkraothernationality,thkracorrstate" & vbCrLf
@@ -627,7 +627,7 @@ Partial Public Class frmcdslholdermove
                 lsGetSql = lsGetSql & " ,thnationality,thoccupation,thpanexmpcatg,thpanid,thpfraddproof" & vbCrLf
                 lsGetSql = lsGetSql & "  ,thpfrrefid,thpfrcountry,thpfrstate,thpoliticalconn,thkraresproof,thkraresstatus" & vbCrLf
                 lsGetSql = lsGetSql & "   ,thpancopyattached,thpanexempted,thgender,thkranetworth" & vbCrLf
-                lsGetSql = lsGetSql & " ,thcranr,thcorraddressstate,thmailingaddress,thkraipvdt" & vbCrLf
+                lsGetSql = lsGetSql & " ,thcranr,thcorraddressstate,thmailingaddress,thkraipvdt,thkraregno,thkraothernationality,THIncomedate,fhfatname" & vbCrLf
                 lsGetSql = lsGetSql & " ,thkranetworthdt,thkracorraddproofdt,thpfraddproofdt,kra3AcHolderTypeFlag, th_AcHolderType, th_AcTypeCentralKyc, th_fatherSpouseFlag, th_fatherSpousePrefix, th_regOfIncorpCntry, th_cntryOfRes, th_identificationType, th_taxIdNumber, th_TINIssuingCountry, th_fhkrapermanentaddresstype, th_corraddresstype, th_riskCategory, th_ipvinitbranch, th_ipvinitempcode, th_kycDeclarationDate, th_kycDeclarationPlace, thgenmothername, THckycidnumber, thckycidproof, thEID, ldthnameaspanno, thfnameaspan , thmnameaspan, thlnameaspan,threlid, thvid, thkrastatus, thkraupdatedate, thkraupdatetype, thcustflag, thmodiflag" & vbCrLf
                 lsGetSql = lsGetSql & " from ld_LdKycDetails" & vbCrLf
                 lsGetSql = lsGetSql & " where fhkrano = '" & funSqlText(ccomclno) & "'" & vbCrLf
@@ -647,23 +647,23 @@ Partial Public Class frmcdslholdermove
                 If rsMaxKrano.Rows.Count > 0 Then
                     ' Fills the third holder's controls. The number mask here is "TextMaskBox", as
                     ' for the first holder.
-                    loUsrKRADetails.ctxtthkraadharno.Properties.AccessibleDescription = rsMaxKrano.Rows(0)("fhkraadharno").ToString.Trim
-                    loUsrKRADetails.ctxtthkraadharno.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("fhkraadharno").ToString.Trim, "TextMaskBox")
-                    loUsrKRADetails.ntxtthkranetworth.Text = rsMaxKrano.Rows(0)("fhkranetworth").ToString.Trim
-                    loUsrKRADetails.ctxtthkraregno.Text = rsMaxKrano.Rows(0)("fhkraregno").ToString.Trim
-                    loUsrKRADetails.ctxtthkraotheroccupation.Text = rsMaxKrano.Rows(0)("fhkraoccupationother").ToString.Trim
-                    loUsrKRADetails.ctxtthkrafathername.Text = rsMaxKrano.Rows(0)("shkrafathername").ToString.Trim
-                    loUsrKRADetails.ctxtthkraisdno.Text = IIf(rsMaxKrano.Rows(0)("shkraisdno").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("shkraisdno").ToString.Trim)
-                    loUsrKRADetails.ctxtthkrastdno.Text = IIf(rsMaxKrano.Rows(0)("shkrastdno").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("shkrastdno").ToString.Trim)
-                    loUsrKRADetails.ctxtthkraresidence.Text = IIf(rsMaxKrano.Rows(0)("shkraresno").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("shkraresno").ToString.Trim)
-                    loUsrKRADetails.ctxtthkramobile.Text = IIf(rsMaxKrano.Rows(0)("shkramobile").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("shkramobile").ToString.Trim)
-                    loUsrKRADetails.ctxtthkraofficeno.Text = IIf(rsMaxKrano.Rows(0)("shkraofficeno").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("shkraofficeno").ToString.Trim)
-                    loUsrKRADetails.ctxtthkrafaxno.Text = IIf(rsMaxKrano.Rows(0)("shkrafax").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("shkrafax").ToString.Trim)
-                    loUsrKRADetails.ctxtthkraIPVPersonname.Text = rsMaxKrano.Rows(0)("fhkraipvpersonname").ToString.Trim
-                    loUsrKRADetails.ctxtthkraIPVDesignation.Text = rsMaxKrano.Rows(0)("fhkraipvdesignation").ToString.Trim
-                    loUsrKRADetails.ctxtthkraIPVOrgname.Text = rsMaxKrano.Rows(0)("fhkraipvorgname").ToString.Trim
-                    loUsrKRADetails.ctxtthkracorrstateother.Text = rsMaxKrano.Rows(0)("fhkracorrstateother").ToString.Trim
-                    loUsrKRADetails.ctxtthkrapfrstateother.Text = rsMaxKrano.Rows(0)("fhkrapfrstateother").ToString.Trim
+                    loUsrKRADetails.ctxtthkraadharno.Properties.AccessibleDescription = rsMaxKrano.Rows(0)("thkraadharno").ToString.Trim
+                    loUsrKRADetails.ctxtthkraadharno.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("thkraadharno").ToString.Trim, "TextMaskBox")
+                    loUsrKRADetails.ntxtthkranetworth.Text = rsMaxKrano.Rows(0)("thkranetworth").ToString.Trim
+                    loUsrKRADetails.ctxtthkraregno.Text = rsMaxKrano.Rows(0)("thkraregno").ToString.Trim
+                    loUsrKRADetails.ctxtthkraotheroccupation.Text = rsMaxKrano.Rows(0)("thkraoccupationother").ToString.Trim
+                    loUsrKRADetails.ctxtthkrafathername.Text = rsMaxKrano.Rows(0)("thkrafathername").ToString.Trim
+                    loUsrKRADetails.ctxtthkraisdno.Text = IIf(rsMaxKrano.Rows(0)("thkraisdno").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("thkraisdno").ToString.Trim)
+                    loUsrKRADetails.ctxtthkrastdno.Text = IIf(rsMaxKrano.Rows(0)("thkrastdno").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("thkrastdno").ToString.Trim)
+                    loUsrKRADetails.ctxtthkraresidence.Text = IIf(rsMaxKrano.Rows(0)("thkraresidence").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("thkraresidence").ToString.Trim)
+                    loUsrKRADetails.ctxtthkramobile.Text = IIf(rsMaxKrano.Rows(0)("thkramobile").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("thkramobile").ToString.Trim)
+                    loUsrKRADetails.ctxtthkraofficeno.Text = IIf(rsMaxKrano.Rows(0)("thkraofficeno").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("thkraofficeno").ToString.Trim)
+                    loUsrKRADetails.ctxtthkrafaxno.Text = IIf(rsMaxKrano.Rows(0)("thkrafaxno").ToString.Trim = gsNotInUse, "", rsMaxKrano.Rows(0)("thkrafaxno").ToString.Trim)
+                    loUsrKRADetails.ctxtthkraIPVPersonname.Text = rsMaxKrano.Rows(0)("thkraipvpersonname").ToString.Trim
+                    loUsrKRADetails.ctxtthkraIPVDesignation.Text = rsMaxKrano.Rows(0)("thkraipvdesignation").ToString.Trim
+                    loUsrKRADetails.ctxtthkraIPVOrgname.Text = rsMaxKrano.Rows(0)("thkraipvorgname").ToString.Trim
+                    loUsrKRADetails.ctxtthkracorrstateother.Text = rsMaxKrano.Rows(0)("thkracorrstateother").ToString.Trim
+                    loUsrKRADetails.ctxtthkrapfrstateother.Text = rsMaxKrano.Rows(0)("thkrapfrstateother").ToString.Trim
                     loUsrKRADetails.lethkraannualincome.EditValue = rsMaxKrano.Rows(0)("thkraannualincome").ToString.Trim
                     loUsrKRADetails.lethkraannualincome.Text = rsMaxKrano.Rows(0)("thkraannualincome").ToString.Trim
                     loUsrKRADetails.lethkracorrcountry.EditValue = rsMaxKrano.Rows(0)("thkracorrcountry").ToString.Trim
@@ -671,15 +671,15 @@ Partial Public Class frmcdslholdermove
                     loUsrKRADetails.lethkracorraddproof.EditValue = rsMaxKrano.Rows(0)("thkracorraddproof").ToString.Trim
                     loUsrKRADetails.lethkracorraddproof.Text = rsMaxKrano.Rows(0)("thkracorraddproof").ToString.Trim
                     If loUsrKRADetails.lethkracorraddproof.Text.Trim = "ADHAR" Then
-                        loUsrKRADetails.ctxtthkracorrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("fhkracorrrefid").ToString.Trim, "TextMask")
+                        loUsrKRADetails.ctxtthkracorrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("thkracorrrefid").ToString.Trim, "TextMask")
                     Else
-                        loUsrKRADetails.ctxtthkracorrrefid.Text = rsMaxKrano.Rows(0)("fhkracorrrefid").ToString.Trim
+                        loUsrKRADetails.ctxtthkracorrrefid.Text = rsMaxKrano.Rows(0)("thkracorrrefid").ToString.Trim
                     End If
                     ' Same code "90" recheck as for the second holder, but using the "TextMask"
                     ' mode.
                     If gaClientInfo(16) = "90" Then
                         If loUsrKRADetails.lethkracorraddproof.EditValue.ToString.Trim = "ADHAR" Then
-                            loUsrKRADetails.ctxtthkracorrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("fhkracorrrefid").ToString.Trim, "TextMask")
+                            loUsrKRADetails.ctxtthkracorrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("thkracorrrefid").ToString.Trim, "TextMask")
                         End If
                     End If
 
@@ -702,13 +702,13 @@ Partial Public Class frmcdslholdermove
                     loUsrKRADetails.lethkrapfraddproof.EditValue = rsMaxKrano.Rows(0)("thpfraddproof").ToString.Trim
                     loUsrKRADetails.lethkrapfraddproof.Text = rsMaxKrano.Rows(0)("thpfraddproof").ToString.Trim
                     If loUsrKRADetails.lethkrapfraddproof.Text.Trim = "ADHAR" Then
-                        loUsrKRADetails.ctxtthkrapfrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("fhkraPFRrefid").ToString.Trim, "TextMask")
+                        loUsrKRADetails.ctxtthkrapfrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("thpfrrefid").ToString.Trim, "TextMask")
                     Else
-                        loUsrKRADetails.ctxtthkrapfrrefid.Text = rsMaxKrano.Rows(0)("fhkraPFRrefid").ToString.Trim
+                        loUsrKRADetails.ctxtthkrapfrrefid.Text = rsMaxKrano.Rows(0)("thpfrrefid").ToString.Trim
                     End If
                     If gaClientInfo(16) = "90" Then
                         If loUsrKRADetails.lethkrapfraddproof.EditValue.ToString.Trim = "ADHAR" Then
-                            loUsrKRADetails.ctxtthkrapfrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("fhkraPFRrefid").ToString.Trim, "TextMask")
+                            loUsrKRADetails.ctxtthkrapfrrefid.Text = funEncryptAlphaNumeric(rsMaxKrano.Rows(0)("thpfrrefid").ToString.Trim, "TextMask")
                         End If
                     End If
                     loUsrKRADetails.lethkrapfrcountry.EditValue = rsMaxKrano.Rows(0)("thpfrcountry").ToString.Trim
@@ -727,7 +727,7 @@ Partial Public Class frmcdslholdermove
                     loUsrKRADetails.lethkrapanexempted.Text = rsMaxKrano.Rows(0)("thpanexempted").ToString.Trim
                     loUsrKRADetails.lethkragender.EditValue = rsMaxKrano.Rows(0)("thgender").ToString.Trim
                     loUsrKRADetails.lethkragender.Text = rsMaxKrano.Rows(0)("thgender").ToString.Trim
-                    loUsrKRADetails.lethkraothernationality.EditValue = rsMaxKrano.Rows(0)("fhkraothernationality").ToString.Trim
+                    loUsrKRADetails.lethkraothernationality.EditValue = rsMaxKrano.Rows(0)("thkraothernationality").ToString.Trim
                     loUsrKRADetails.ddpthkraipvdt.Text = IIf(IsDBNull(rsMaxKrano.Rows(0)("thkraipvdt")), gdDefaultNullDate, rsMaxKrano.Rows(0)("thkraipvdt"))
                     loUsrKRADetails.ddpthkranetworthdt.Text = IIf(IsDBNull(rsMaxKrano.Rows(0)("thkranetworthdt")), gdDefaultNullDate, rsMaxKrano.Rows(0)("thkranetworthdt"))
                     loUsrKRADetails.ddpthkracorraddproofdt.Text = IIf(IsDBNull(rsMaxKrano.Rows(0)("thkracorraddproofdt")), gdDefaultNullDate, rsMaxKrano.Rows(0)("thkracorraddproofdt"))
@@ -785,31 +785,31 @@ Partial Public Class frmcdslholdermove
                     loUsrKRADetails.ctxtthDeclarationplace.Text = rsMaxKrano.Rows(0)("th_kycDeclarationPlace").ToString.Trim
 
                     loUsrKRADetails.ctxtthGenmothername.Text = rsMaxKrano.Rows(0)("thgenmothername").ToString.Trim
-                    loUsrKRADetails.ctxtckycno3.Text = rsMaxKrano.Rows(0)("fhkckycidnumber").ToString.Trim
-                    loUsrKRADetails.lethckycidproof.EditValue = rsMaxKrano.Rows(0)("fhkckycidproof").ToString.Trim
-                    loUsrKRADetails.lethckycidproof.Text = rsMaxKrano.Rows(0)("fhkckycidproof").ToString.Trim
+                    loUsrKRADetails.ctxtckycno3.Text = rsMaxKrano.Rows(0)("THckycidnumber").ToString.Trim
+                    loUsrKRADetails.lethckycidproof.EditValue = rsMaxKrano.Rows(0)("thckycidproof").ToString.Trim
+                    loUsrKRADetails.lethckycidproof.Text = rsMaxKrano.Rows(0)("thckycidproof").ToString.Trim
 
-                    loUsrKRADetails.ctxtthkraEID.Text = rsMaxKrano.Rows(0)("fhkraeduchold").ToString.Trim
-                    loUsrKRADetails.ctxtldthnameasperPAN.Text = rsMaxKrano.Rows(0)("ldfhnaspanno").ToString.Trim
+                    loUsrKRADetails.ctxtthkraEID.Text = rsMaxKrano.Rows(0)("thEID").ToString.Trim
+                    loUsrKRADetails.ctxtldthnameasperPAN.Text = rsMaxKrano.Rows(0)("ldthnameaspanno").ToString.Trim
 
-                    loUsrKRADetails.ctxtthfnameaspan.Text = rsMaxKrano.Rows(0)("fhfnameaspan").ToString.Trim
-                    loUsrKRADetails.ctxtthmnameaspan.Text = rsMaxKrano.Rows(0)("fhmnameaspan").ToString.Trim
-                    loUsrKRADetails.ctxtthlnameaspan.Text = rsMaxKrano.Rows(0)("fhlnameaspan").ToString.Trim
+                    loUsrKRADetails.ctxtthfnameaspan.Text = rsMaxKrano.Rows(0)("thfnameaspan").ToString.Trim
+                    loUsrKRADetails.ctxtthmnameaspan.Text = rsMaxKrano.Rows(0)("thmnameaspan").ToString.Trim
+                    loUsrKRADetails.ctxtthlnameaspan.Text = rsMaxKrano.Rows(0)("thlnameaspan").ToString.Trim
 
-                    loUsrKRADetails.ctxtThRelId.Text = rsMaxKrano.Rows(0)("fhkrarelid").ToString.Trim
-                    loUsrKRADetails.ctxtthkravid.Text = rsMaxKrano.Rows(0)("fhkravid").ToString.Trim
-                    loUsrKRADetails.ctxt3rdHolderKrastatus.Text = rsMaxKrano.Rows(0)("fhkrastatus").ToString.Trim
+                    loUsrKRADetails.ctxtThRelId.Text = rsMaxKrano.Rows(0)("threlid").ToString.Trim
+                    loUsrKRADetails.ctxtthkravid.Text = rsMaxKrano.Rows(0)("thvid").ToString.Trim
+                    loUsrKRADetails.ctxt3rdHolderKrastatus.Text = rsMaxKrano.Rows(0)("thkrastatus").ToString.Trim
 
                     loUsrKRADetails.ddpTHIncomedate.Text = IIf(IsDBNull(rsMaxKrano.Rows(0)("THIncomedate")), gdDefaultNullDate, rsMaxKrano.Rows(0)("THIncomedate"))
-                    loUsrKRADetails.lethkraupdatetype.EditValue = rsMaxKrano.Rows(0)("fhkraupdatetype").ToString.Trim
-                    loUsrKRADetails.lethkraupdatetype.Text = rsMaxKrano.Rows(0)("fhkraupdatetype").ToString.Trim
-                    If rsMaxKrano.Rows(0)("fhkracustflag").ToString.Trim = "1" Then
+                    loUsrKRADetails.lethkraupdatetype.EditValue = rsMaxKrano.Rows(0)("thkraupdatetype").ToString.Trim
+                    loUsrKRADetails.lethkraupdatetype.Text = rsMaxKrano.Rows(0)("thkraupdatetype").ToString.Trim
+                    If rsMaxKrano.Rows(0)("thcustflag").ToString.Trim = "1" Then
                         loUsrKRADetails.chkthkracustomer.Checked = True
                     Else
                         loUsrKRADetails.chkthkracustomer.Checked = False
                     End If
 
-                    If rsMaxKrano.Rows(0)("fhkramodiflag").ToString.Trim = "1" Then
+                    If rsMaxKrano.Rows(0)("thmodiflag").ToString.Trim = "1" Then
                         loUsrKRADetails.chkthkramodified.Checked = True
                     Else
                         loUsrKRADetails.chkthkramodified.Checked = False
@@ -903,7 +903,7 @@ Partial Public Class frmcdslholdermove
 
                 ' Only the first firm row is used. With no rows the firm-name box keeps its
                 ' previous text.
-                If ldsfirmname.Rows.Count > 0 Then
+                If ldsfirmname IsNot Nothing AndAlso ldsfirmname.Rows.Count > 0 Then
                     loUsrGenInfo.ctxtcdslfirmnameforld.Text = ldsfirmname.Rows(0)("LDJOINTFIRMNAME").ToString.Trim
                 End If
 
