@@ -19,8 +19,9 @@ Partial Public Class frmcdslholdermove
     ''' left it. A second or third holder counts as present only if that holder's trimmed
     ''' name-as-per-PAN text is not blank; no other field of the holder is looked at. Example with
     ''' three holders and both the first and second delete boxes ticked: the first check moves
-    ''' holder 2 to place one and holder 3 to place two, then clears place three. The second check
-    ''' then finds the third name blank and the second name filled, so it clears place two. The
+    ''' holder 2 to place one and holder 3 to place two, then clears place three. Because the
+    ''' second box is also ticked, the first check runs once more, finds the third name blank and
+    ''' the second name filled, and moves place two into place one before clearing place two. The
     ''' former third holder is left alone in place one.
     ''' </summary>
     Sub KRADetailsMove()
@@ -29,7 +30,8 @@ Partial Public Class frmcdslholdermove
         ' And, not AndAlso, so all of them are evaluated even when the box is unchecked. If the
         ' second holder's name is blank, neither this branch nor the ElseIf runs, and the first
         ' holder's fields are left as they are.
-        If chkdeletefhholder.Checked = True And loUsrKRADetails.ctxtldthnameasperPAN.Text.Trim <> "" And loUsrKRADetails.ctxtldshnameasperPAN.Text.Trim <> "" Then
+        For liPass As Integer = 1 To If(chkdeleteshholder.Checked = True, 2, 1)
+        If chkdeletefhholder.Checked = True And chkdeletethholder.Checked = False And loUsrKRADetails.ctxtldthnameasperPAN.Text.Trim <> "" And loUsrKRADetails.ctxtldshnameasperPAN.Text.Trim <> "" Then
             'if 2nd & 3rd Holder are presents then copy the Second to First holder 
             loUsrKRADetails.ctxtfhkraadharno.Text = loUsrKRADetails.ctxtshkraadharno.Properties.AccessibleDescription
             ' Every copy from place two into place one must finish before the copies from place
@@ -89,7 +91,7 @@ Partial Public Class frmcdslholdermove
             loUsrKRADetails.lefhkrapoliticalconn.Text = loUsrKRADetails.leshkrapoliticalconn.Text
 
             loUsrKRADetails.lefhkraresproof.EditValue = loUsrKRADetails.leshkraresproof.EditValue
-            loUsrKRADetails.lefhkraresproof.Text = loUsrKRADetails.leshkraresproof.EditValue
+            loUsrKRADetails.lefhkraresproof.Text = loUsrKRADetails.leshkraresproof.Text
 
             loUsrKRADetails.lefhkraresstatus.EditValue = loUsrKRADetails.leshkraresstatus.EditValue
             loUsrKRADetails.lefhkraresstatus.Text = loUsrKRADetails.leshkraresstatus.Text
@@ -125,7 +127,7 @@ Partial Public Class frmcdslholdermove
             loUsrKRADetails.leAcTypeCentralKyc.Text = loUsrKRADetails.leshAcTypeCentralKyc.Text
             'Individual
             loUsrKRADetails.leCountryofResidence.EditValue = loUsrKRADetails.leshCountryofResidence.EditValue
-            loUsrKRADetails.leCountryofResidence.Text = loUsrKRADetails.leshCountryofResidence.EditValue
+            loUsrKRADetails.leCountryofResidence.Text = loUsrKRADetails.leshCountryofResidence.Text
 
             loUsrKRADetails.leIdentificationType.EditValue = loUsrKRADetails.leshIdentificationType.EditValue
             loUsrKRADetails.leIdentificationType.Text = loUsrKRADetails.leshIdentificationType.Text
@@ -232,8 +234,8 @@ Partial Public Class frmcdslholdermove
             loUsrKRADetails.leshkranationality.Text = loUsrKRADetails.lethkranationality.Text
             loUsrKRADetails.leshkraoccupation.EditValue = loUsrKRADetails.lethkraoccupation.EditValue
             loUsrKRADetails.leshkraoccupation.Text = loUsrKRADetails.lethkraoccupation.Text
-            loUsrKRADetails.leshkrapanexmpcatg.EditValue = loUsrKRADetails.lethkrapanexempted.EditValue
-            loUsrKRADetails.leshkrapanexmpcatg.Text = loUsrKRADetails.lethkrapanexempted.Text
+            loUsrKRADetails.leshkrapanexmpcatg.EditValue = loUsrKRADetails.lethkrapanexmpcateg.EditValue
+            loUsrKRADetails.leshkrapanexmpcatg.Text = loUsrKRADetails.lethkrapanexmpcateg.Text
             loUsrKRADetails.leshkrapanid.EditValue = loUsrKRADetails.lethkrapanid.EditValue
             loUsrKRADetails.leshkrapanid.Text = loUsrKRADetails.lethkrapanid.Text
 
@@ -488,14 +490,15 @@ Partial Public Class frmcdslholdermove
             loUsrFATCADet.leFatcaTHTaxResidence1.EditValue = ""
             loUsrFATCADet.leFatcaTHTaxResidence1.Text = ""
             loUsrFATCADet.ctxtFatcaTHTaxPayID1.Text = ""
-        ElseIf chkdeletefhholder.Checked = True And loUsrKRADetails.ctxtldthnameasperPAN.Text.Trim = "" And loUsrKRADetails.ctxtldshnameasperPAN.Text.Trim <> "" Then
+        ElseIf chkdeletefhholder.Checked = True And (loUsrKRADetails.ctxtldthnameasperPAN.Text.Trim = "" Or chkdeletethholder.Checked = True) And loUsrKRADetails.ctxtldshnameasperPAN.Text.Trim <> "" Then
             '*****if 2nd Holder are Present then copy the Second to First holder
 
             loUsrKRADetails.ctxtfhkraadharno.Text = loUsrKRADetails.ctxtshkraadharno.Properties.AccessibleDescription
             ' This branch covers two holders: the second holder's name is filled and the third
-            ' holder's name is blank. The copies into place one match the branch above. Place two
-            ' is then cleared, and place three is not touched. Only the third holder's name is
-            ' tested, so any other third-holder fields stay as they are.
+            ' holder's name is blank or the third holder is being deleted. The copies into place
+            ' one match the branch above. Place two is then cleared, and place three is not touched.
+            ' Only the third holder's name and delete box are tested, so any other third-holder
+            ' fields stay as they are.
             loUsrKRADetails.ntxtfhkranetworth.Text = loUsrKRADetails.ntxtshkranetworth.Text
 
             loUsrKRADetails.ctxtfhkraregno.Text = loUsrKRADetails.ctxtshkraregno.Text
@@ -540,7 +543,7 @@ Partial Public Class frmcdslholdermove
 
 
             loUsrKRADetails.lefhkraresproof.EditValue = loUsrKRADetails.leshkraresproof.EditValue
-            loUsrKRADetails.lefhkraresproof.Text = loUsrKRADetails.leshkraresproof.EditValue
+            loUsrKRADetails.lefhkraresproof.Text = loUsrKRADetails.leshkraresproof.Text
             loUsrKRADetails.lefhkraresstatus.EditValue = loUsrKRADetails.leshkraresstatus.EditValue
             loUsrKRADetails.lefhkraresstatus.Text = loUsrKRADetails.leshkraresstatus.Text
             loUsrKRADetails.lefhkrapancopyattached.EditValue = loUsrKRADetails.leshkrapanattached.EditValue
@@ -565,7 +568,7 @@ Partial Public Class frmcdslholdermove
             'Individual
             loUsrKRADetails.leCountryofResidence.EditValue = loUsrKRADetails.leshCountryofResidence.EditValue
             ' The moved value lands in the first holder's unprefixed country of residence lookup.
-            loUsrKRADetails.leCountryofResidence.Text = loUsrKRADetails.leshCountryofResidence.EditValue
+            loUsrKRADetails.leCountryofResidence.Text = loUsrKRADetails.leshCountryofResidence.Text
 
 
             loUsrKRADetails.leIdentificationType.EditValue = loUsrKRADetails.leshIdentificationType.EditValue
@@ -662,8 +665,8 @@ Partial Public Class frmcdslholdermove
             loUsrKRADetails.leshkranationality.Text = ""
             loUsrKRADetails.leshkraoccupation.EditValue = ""
             loUsrKRADetails.leshkraoccupation.Text = ""
-            loUsrKRADetails.leshkrapanexemp.EditValue = ""
-            loUsrKRADetails.leshkrapanexemp.Text = ""
+            loUsrKRADetails.leshkrapanexmpcatg.EditValue = ""
+            loUsrKRADetails.leshkrapanexmpcatg.Text = ""
             loUsrKRADetails.leshkrapanid.EditValue = ""
             loUsrKRADetails.leshkrapanid.Text = ""
             loUsrKRADetails.leshkrapfraddproof.EditValue = ""
@@ -756,6 +759,7 @@ Partial Public Class frmcdslholdermove
             loUsrFATCADet.ctxtFatcaSHTaxPayID1.Text = ""
 
         End If
+        Next
 
         'Second Holder KRA
         If chkdeleteshholder.Checked = True And loUsrKRADetails.ctxtldthnameasperPAN.Text.Trim <> "" And loUsrKRADetails.ctxtldshnameasperPAN.Text.Trim <> "" Then
@@ -803,8 +807,8 @@ Partial Public Class frmcdslholdermove
             loUsrKRADetails.leshkranationality.Text = loUsrKRADetails.lethkranationality.Text
             loUsrKRADetails.leshkraoccupation.EditValue = loUsrKRADetails.lethkraoccupation.EditValue
             loUsrKRADetails.leshkraoccupation.Text = loUsrKRADetails.lethkraoccupation.Text
-            loUsrKRADetails.leshkrapanexmpcatg.EditValue = loUsrKRADetails.lethkrapanexempted.EditValue
-            loUsrKRADetails.leshkrapanexmpcatg.Text = loUsrKRADetails.lethkrapanexempted.Text
+            loUsrKRADetails.leshkrapanexmpcatg.EditValue = loUsrKRADetails.lethkrapanexmpcateg.EditValue
+            loUsrKRADetails.leshkrapanexmpcatg.Text = loUsrKRADetails.lethkrapanexmpcateg.Text
             loUsrKRADetails.leshkrapanid.EditValue = loUsrKRADetails.lethkrapanid.EditValue
             loUsrKRADetails.leshkrapanid.Text = loUsrKRADetails.lethkrapanid.Text
             loUsrKRADetails.leshkrapfraddproof.EditValue = loUsrKRADetails.lethkrapfraddproof.EditValue
@@ -1046,9 +1050,9 @@ Partial Public Class frmcdslholdermove
         ElseIf chkdeleteshholder.Checked = True And loUsrKRADetails.ctxtldthnameasperPAN.Text.Trim = "" And loUsrKRADetails.ctxtldshnameasperPAN.Text.Trim <> "" Then
 
             ' This branch covers two holders: the second holder's name is filled and the third
-            ' holder's name is blank. There is nothing to move, so place two is only cleared. This
-            ' branch is also reached after the first-holder check has moved an old third holder
-            ' into place two. In that case this clears that holder.
+            ' holder's name is blank. There is nothing to move, so place two is only cleared. When
+            ' the first-holder check has moved an old third holder into place two, that check runs
+            ' again and empties place two, so this branch is not reached for that holder.
             loUsrKRADetails.ctxtshkraadharno.Text = ""
             loUsrKRADetails.ntxtshkranetworth.Text = ""
             loUsrKRADetails.ctxtshkraregno.Text = ""
@@ -1085,8 +1089,8 @@ Partial Public Class frmcdslholdermove
             loUsrKRADetails.leshkranationality.Text = ""
             loUsrKRADetails.leshkraoccupation.EditValue = ""
             loUsrKRADetails.leshkraoccupation.Text = ""
-            loUsrKRADetails.leshkrapanexemp.EditValue = ""
-            loUsrKRADetails.leshkrapanexemp.Text = ""
+            loUsrKRADetails.leshkrapanexmpcatg.EditValue = ""
+            loUsrKRADetails.leshkrapanexmpcatg.Text = ""
             loUsrKRADetails.leshkrapanid.EditValue = ""
             loUsrKRADetails.leshkrapanid.Text = ""
             loUsrKRADetails.leshkrapfraddproof.EditValue = ""
@@ -1184,8 +1188,8 @@ Partial Public Class frmcdslholdermove
             ' When the third-holder delete box is ticked, place three is always cleared, without
             ' testing any name. If an earlier check already moved holder 3 up, place three is
             ' already empty and is cleared again. Example: three holders, with the first and third
-            ' delete boxes ticked. The first check moves holder 3 into place two, so this clearing
-            ' does not remove that person.
+            ' delete boxes ticked. The first check leaves holder 3 in place three, so this clearing
+            ' removes that person.
             loUsrKRADetails.ctxtthkraadharno.Text = ""
             loUsrKRADetails.ntxtthkranetworth.Text = ""
             loUsrKRADetails.ctxtthkraregno.Text = ""
