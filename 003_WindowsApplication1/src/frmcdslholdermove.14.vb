@@ -37,7 +37,7 @@ Partial Public Class frmcdslholdermove
         Dim strsql As String = ""
         Dim strerror As String = ""
 
-        ' Any exception ends the method with no message. Controls filled before the failure keep
+        ' Any exception ends the method and shows its message. Controls filled before the failure keep
         ' their new values. A failure in the power-of-attorney block also skips the guardian
         ' block.
         Try
@@ -250,7 +250,8 @@ Partial Public Class frmcdslholdermove
             End If
 
         Catch ex As Exception
-
+            Logger.WriteLog(LogCategory.Debug, "fillkycdetails : " & ex.Message)
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
