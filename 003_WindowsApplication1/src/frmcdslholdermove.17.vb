@@ -121,7 +121,7 @@ Partial Public Class frmcdslholdermove
                     loUsrCDSLDetails.grconcdslnominee.DataSource = dsnominee.DefaultView
                 End If
             End If
-            dsnominee.Dispose()
+            If Not dsnominee Is Nothing Then dsnominee.Dispose()
             ' This can also be true from an earlier load, so alignment is applied even when this
             ' call bound nothing.
             If Not loUsrCDSLDetails.grconcdslnominee.DataSource Is Nothing Then
