@@ -753,8 +753,8 @@ Partial Public Class frmcdslholdermove
                         With repolenomguarresidual
                             .DataSource = Nothing
                             .DataSource = RetTable.DefaultView
-                            .DisplayMember = "rescode"
-                            .ValueMember = "resdesc"
+                            .DisplayMember = "resdesc"
+                            .ValueMember = "rescode"
                             .AutoHeight = False
                             .AutoComplete = True
                             .ImmediatePopup = True
