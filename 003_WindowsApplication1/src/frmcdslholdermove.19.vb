@@ -71,6 +71,8 @@ Partial Class frmcdslholdermove
                 lcquery += "' AND ADDL_FLD2 = " & gcEncryptCode
                 Logger.WriteLog(LogCategory.Info, " - lcfirmnumber - " & lcquery)
                 lcquery = CommonCryptoEngine.EncryptSql(lcquery, "SALES")
+            Else
+                lcquery += " ORDER BY TO_NUMBER(VALUE_ONE)"
             End If
             dstable = goPCAOracle.ExecuteSQL(lcquery, gcCdslSetSrv, gcCdslSetDb, gcCdslSetOrc(0), lcerr, gnDemoVersion)
 
