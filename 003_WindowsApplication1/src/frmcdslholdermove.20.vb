@@ -33,11 +33,11 @@ Partial Public Class frmcdslholdermove
                     lostrSQLQuery = ""
                     lostrSQLQuery = lostrSQLQuery + "SELECT a.cln_sms_opt_id CSMFLDID,a.CLN_DESC ""Client SMS Name"",a.CLN_MOB_NO ""Mob No"", "
                     ' The flag is 'No' for a null or '0' value and 'Yes' for anything else. The
-                    ' CMID test carries no (+), so only options that have a mapping row for this
-                    ' id are returned.
+                    ' CMID test also carries (+), so options with no mapping row for this id are
+                    ' still returned.
                     lostrSQLQuery = lostrSQLQuery + "  CASE WHEN B.CSG_CLN_SMS_FLD_VALUE is null THEN 'No' WHEN B.CSG_CLN_SMS_FLD_VALUE = '0' THEN 'No' ELSE 'Yes' END as ""DTHC Flag"" "
                     lostrSQLQuery = lostrSQLQuery + " FROM CMM_CDSL_SMS_CLN_OPTIONS a, CLIENT_CDSL_SMS_GRP_MAPPING b "
-                    lostrSQLQuery = lostrSQLQuery + " WHERE A.cln_sms_opt_id=b.csg_sms_opt_id(+) AND b.CSG_CDSL_CMID = " & id & " "
+                    lostrSQLQuery = lostrSQLQuery + " WHERE A.cln_sms_opt_id=b.csg_sms_opt_id(+) AND b.CSG_CDSL_CMID(+) = " & id & " "
                     lostrSQLQuery = lostrSQLQuery + " order by a.CERT_SORT_FLD "
                 Else
                     lostrSQLQuery = ""
@@ -46,7 +46,7 @@ Partial Public Class frmcdslholdermove
                     ' Modify mode reads the archive copy of the mapping with the same filter and
                     ' flag rule.
                     lostrSQLQuery = lostrSQLQuery + " FROM CMM_CDSL_SMS_CLN_OPTIONS a, CLIENT_CDSL_SMS_GRP_MAPPING_Arch b "
-                    lostrSQLQuery = lostrSQLQuery + " WHERE A.cln_sms_opt_id=b.csg_sms_opt_id(+) AND b.CSG_CDSL_CMID = " & id & " "
+                    lostrSQLQuery = lostrSQLQuery + " WHERE A.cln_sms_opt_id=b.csg_sms_opt_id(+) AND b.CSG_CDSL_CMID(+) = " & id & " "
                     lostrSQLQuery = lostrSQLQuery + " order by a.CERT_SORT_FLD "
                 End If
             End If
@@ -139,6 +139,7 @@ Partial Public Class frmcdslholdermove
         Dim lstrCDSLconstant, lstrCDSLDeclval, lstrCDSLValMbr, lstrCDSLValDisp As String
         Try
             loDs = Nothing
+            loUsrCDSLDetails.grConcdslfeesdetails.DataSource = Nothing
             ' Both branches produce the same query, so this grid does not depend on
             ' mbmodifyrecord. Only active rows are read, ordered by Description descending.
             If Not (mbmodifyrecord) Then
@@ -169,8 +170,8 @@ Partial Public Class frmcdslholdermove
                 End If
             End If
             ' When the client has no fee rows, the defaults for ccdsl_restype come from the rule
-            ' fee master. RowCount is read from the grid view, so rows still bound from an earlier
-            ' call also stop this fallback.
+            ' fee master. RowCount is read from the grid view, which is cleared at the start of
+            ' this block.
             If loUsrCDSLDetails.grvwcdslfeesdetails.RowCount = 0 Then
                 loDs = Nothing
                 lostrSQLQuery = ""
@@ -211,9 +212,11 @@ Partial Public Class frmcdslholdermove
                     Logger.WriteLog(LogCategory.QuerySelect, "Encrypted Select Query::" & lostrSQLQuery)
                 End If
                 loDs = CommonServiceQueries.GetMessageCC(lostrSQLQuery, STRCONSTRING, STRDBTYPE, gaUserInfo(0), lsregstatuscheck, lblnDoEncryption)
-                ' This binding has no Nothing check. A Nothing result throws here and the catch
-                ' ends the method, and an empty result is bound as an empty view.
-                loUsrCDSLDetails.grConcdslfeesdetails.DataSource = loDs.DefaultView
+                ' A Nothing result leaves the grid unbound, and an empty result is bound as an
+                ' empty view.
+                If loDs IsNot Nothing Then
+                    loUsrCDSLDetails.grConcdslfeesdetails.DataSource = loDs.DefaultView
+                End If
             End If
 
             loDs = Nothing
@@ -403,8 +406,8 @@ Partial Public Class frmcdslholdermove
                         If Not IsDBNull(loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "enddate").ToString.Trim) Then
                             loUsrCDSLDetails.ddpcdslpoaeffectivefrom.Text = IIf(IsDate(loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "enddate")) = True, Format(loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "enddate"), "dd/MMM/yyyy"), "dd/MMM/yyyy")
                         End If
-                        If Not IsDBNull(loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "CDSL_POA_END_DATE").ToString.Trim) And loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "CDSL_POA_END_DATE").ToString.Trim <> "" Then
-                            loUsrCDSLDetails.ddpcdslpoaeffectiveupto.Text = IIf(IsDate(loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "CDSL_POA_END_DATE")) = True, Format(loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "CDSL_POA_END_DATE"), "dd/MMM/yyyy"), "dd/MMM/yyyy")
+                        If Not IsDBNull(loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "enddate").ToString.Trim) And loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "enddate").ToString.Trim <> "" Then
+                            loUsrCDSLDetails.ddpcdslpoaeffectiveupto.Text = IIf(IsDate(loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "enddate")) = True, Format(loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "enddate"), "dd/MMM/yyyy"), "dd/MMM/yyyy")
                         End If
                         loUsrCDSLDetails.ctxtcdslpoaoremarks.Text = loUsrCDSLDetails.grvwcdslmasterpoa.GetRowCellValue(0, "operatorremarks").ToString()
                     End If
@@ -850,9 +853,9 @@ Partial Public Class frmcdslholdermove
                     loUsrCDSLDetails.grconcdslholderdt.DataSource = loDs.DefaultView
                 End If
             End If
-            ' If the service returned Nothing, Dispose throws here. The catch then skips
-            ' setCDSLGrids and the lookup setup that follows.
-            loDs.Dispose()
+            ' Dispose runs only when the service returned a table; setCDSLGrids and the lookup
+            ' setup that follows run either way.
+            If loDs IsNot Nothing Then loDs.Dispose()
             setCDSLGrids("grconcdslholderdt")
 
             lstrCDSLconstant = "map_dmat_acc"
