@@ -125,12 +125,12 @@ Partial Public Class frmcdslholdermove
                         .Columns.Item(5).FieldName = "srnumber"
                         .Columns.Item(5).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
                         .Columns.Item(5).OptionsColumn.AllowEdit = False
-                        .Columns.Item(6).Caption = "AMT TYPE"
+                        .Columns.Item(6).Caption = "OTHERS"
                         .Columns.Item(6).Width = 5
                         .Columns.Item(6).FieldName = "others"
                         .Columns.Item(6).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
                         .Columns.Item(6).Visible = True
-                        .Columns.Item(7).Caption = "OTHERS"
+                        .Columns.Item(7).Caption = "REASON CODE"
                         .Columns.Item(7).Width = 5
                         .Columns.Item(7).FieldName = "reasoncode"
                         .Columns.Item(7).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
@@ -191,7 +191,7 @@ Partial Public Class frmcdslholdermove
                         .Columns.Item(4).ColumnEdit = loUsrCDSLDetails.Repolecdslsubstatus1
                         .Columns.Item(5).Caption = "SRNUMBER"
                         .Columns.Item(5).Width = 5
-                        .Columns.Item(5).FieldName = "nomguardname"
+                        .Columns.Item(5).FieldName = "srnumber"
                         .Columns.Item(5).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Default
                         .Columns.Item(5).Visible = False
 
@@ -200,7 +200,7 @@ Partial Public Class frmcdslholdermove
                         .Columns.Item(6).FieldName = "flag"
                         .Columns.Item(6).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Default
                         .Columns.Item(6).Visible = False
-                        .HorzScrollVisibility = True
+                        .HorzScrollVisibility = DevExpress.XtraGrid.Views.Base.ScrollVisibility.Always
                         If .RowCount = 0 Then
                             strQryAddNewRow = ""
                             loadnewrowgrid(strQryAddNewRow)
@@ -364,9 +364,8 @@ Partial Public Class frmcdslholdermove
                                             loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFees.DefaultView
                                         Else
                                             ' Fallback query for an account with no rows in the
-                                            ' first result. Its result is bound without a Nothing
-                                            ' check, so a failed query throws at .DefaultView and
-                                            ' control goes to the Catch.
+                                            ' first result. Its result is bound only when the
+                                            ' query returned a table.
                                             strQry = ""
                                             strQry += ""
                                             strQry = strQry & "" & gAccNo & ""
@@ -377,7 +376,9 @@ Partial Public Class frmcdslholdermove
                                                 strQry = CCMService.Common.CommonCryptoEngine.EncryptSql(strQry, "<sql-encryption-key>")
                                             End If
                                             dtFees = clsDataAccess.GetDataTable(strQry, gConnString, gProvider, gServerInfo(0), strErr, gEncryptMode)
-                                            loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFees.DefaultView
+                                            If dtFees IsNot Nothing Then
+                                                loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFees.DefaultView
+                                            End If
                                         End If
                                     Else
                                         ' Same fallback for the case where the first query
@@ -392,7 +393,9 @@ Partial Public Class frmcdslholdermove
                                             strQry = CCMService.Common.CommonCryptoEngine.EncryptSql(strQry, "<sql-encryption-key>")
                                         End If
                                         dtFees = clsDataAccess.GetDataTable(strQry, gConnString, gProvider, gServerInfo(0), strErr, gEncryptMode)
-                                        loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFees.DefaultView
+                                        If dtFees IsNot Nothing Then
+                                            loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFees.DefaultView
+                                        End If
                                     End If
                                     ' When this setting check holds, the table bound above is
                                     ' dropped and the grid is rebound to this query's result,
@@ -496,9 +499,8 @@ Partial Public Class frmcdslholdermove
                         .Columns.Item(5).Visible = False
                         .BestFitColumns()
                         .OptionsView.ColumnAutoWidth = True
-                        ' This binding does not check the row count or Nothing. An empty result
-                        ' still replaces the data source, and a Nothing result throws at
-                        ' .DefaultView.
+                        ' This binding does not check the row count. An empty result still
+                        ' replaces the data source, and a Nothing result leaves it as it was.
                         If .RowCount = 0 Then
                             strQry = ""
                             strQry += ""
@@ -509,8 +511,10 @@ Partial Public Class frmcdslholdermove
                                 strQry = CCMService.Common.CommonCryptoEngine.EncryptSql(strQry, "<sql-encryption-key>")
                             End If
                             ds = clsDataAccess.GetDataTable(strQry, gConnString, gProvider, gServerInfo(0), strErr, gEncryptMode)
-                            loUsrCDSLDetails.grConcdslsharinginfo.DataSource = ds.DefaultView
-                            ds.Dispose()
+                            If ds IsNot Nothing Then
+                                loUsrCDSLDetails.grConcdslsharinginfo.DataSource = ds.DefaultView
+                                ds.Dispose()
+                            End If
                             ds = Nothing
                         End If
                     End With
@@ -602,9 +606,10 @@ Partial Public Class frmcdslholdermove
                                 End With
                             End If
                         End If
-                        ' This runs even when GetDataTable returned Nothing. That case throws
-                        ' NullReferenceException and is handled by the Catch.
-                        ds.Dispose()
+                        ' This runs only when GetDataTable returned a table.
+                        If ds IsNot Nothing Then
+                            ds.Dispose()
+                        End If
                     End If
                 Case ""
                     ds = Nothing
@@ -631,7 +636,9 @@ Partial Public Class frmcdslholdermove
                                 End With
                             End If
                         End If
-                        ds.Dispose()
+                        If ds IsNot Nothing Then
+                            ds.Dispose()
+                        End If
                     End If
                 Case ""
                     ds = Nothing
@@ -676,9 +683,26 @@ Partial Public Class frmcdslholdermove
                     End If
                 Case ""
                     ds = Nothing
-                    ' The UCC columns are configured only when rows are already present, and data
-                    ' is loaded only when there are none. Because the layout check runs first, a
-                    ' call that loads data leaves the columns unconfigured until the next call.
+                    ' Data is loaded only when there are no rows. The load runs before the layout
+                    ' check, so the UCC columns are configured in the same call once rows are
+                    ' present.
+                    If loUsrCDSLDetails.grvwUCCDetails.RowCount = 0 Then
+                        strQry = ""
+                        strQry += ""
+                        If CDbl(gEncryptMode) = 1 Then
+                            gRandomToken = CStr(Rnd())
+                            strQry = strQry & "" & gRandomToken
+                            CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Query, "" & strQry)
+                            strQry = CCMService.Common.CommonCryptoEngine.EncryptSql(strQry, "<sql-encryption-key>")
+                        End If
+                        ds = clsDataAccess.GetDataTable(strQry, gConnString, gProvider, gServerInfo(0), strErr, gEncryptMode)
+                        If ds IsNot Nothing Then
+                            If ds.Rows.Count > 0 Then
+                                loUsrCDSLDetails.grconUCCDetails.DataSource = ds.DefaultView
+                            End If
+                            ds.Dispose()
+                        End If
+                    End If
                     If loUsrCDSLDetails.grvwUCCDetails.RowCount > 0 Then
                         With loUsrCDSLDetails.grvwUCCDetails
                             .Columns.Item(0).Caption = ""
@@ -707,23 +731,6 @@ Partial Public Class frmcdslholdermove
                             ' Adding rows is allowed only in the configured, non-empty state.
                             .OptionsBehavior.AllowAddRows = True
                         End With
-                    End If
-                    If loUsrCDSLDetails.grvwUCCDetails.RowCount = 0 Then
-                        strQry = ""
-                        strQry += ""
-                        If CDbl(gEncryptMode) = 1 Then
-                            gRandomToken = CStr(Rnd())
-                            strQry = strQry & "" & gRandomToken
-                            CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Query, "" & strQry)
-                            strQry = CCMService.Common.CommonCryptoEngine.EncryptSql(strQry, "<sql-encryption-key>")
-                        End If
-                        ds = clsDataAccess.GetDataTable(strQry, gConnString, gProvider, gServerInfo(0), strErr, gEncryptMode)
-                        If ds IsNot Nothing Then
-                            If ds.Rows.Count > 0 Then
-                                loUsrCDSLDetails.grconUCCDetails.DataSource = ds.DefaultView
-                            End If
-                            ds.Dispose()
-                        End If
                     End If
                 Case ""
                     ds = Nothing
