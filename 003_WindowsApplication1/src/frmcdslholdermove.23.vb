@@ -107,7 +107,6 @@ Partial Public Class frmcdslholdermove
                     loDataTable = Nothing
                     lsSQL = ""
                     lsSQL = lsSQL + ComNewLine + "SELECT FI_DESCRIPTION ,FI_FEES_CODE from STP_FEEDET_INFO "
-                    lsSQL = lsSQL + CStr(lgBatchID) + "'"
 
                     If gsDBType = "" Then
                         gsUniqueValue = CStr(Rnd())
@@ -204,14 +203,12 @@ Partial Public Class frmcdslholdermove
                     RepositoryItemGridLookUpEditclosurereasoncode.DataSource = Nothing
                     loDataTable = Nothing
                     lsSQL = ""
-                    lsSQL = lsSQL + CStr(lgClientID) + "'"
                     ' 'Married' with code 'MAR' is always offered alongside the rows from
                     ' dp_manual.
                     lsSQL = lsSQL + ComNewLine + "SELECT 'Married' dm_subtrans_desc, 'MAR' dm_subtrans_code FROM DUAL"
                     lsSQL = lsSQL + ComNewLine + " UNION"
                     lsSQL = lsSQL + ComNewLine + "SELECT dm_subtrans_desc, dm_subtrans_code FROM dp_manual WHERE dm_msg_type='530'"
                     lsSQL = lsSQL + ComNewLine + " and dm_section_code='530-2' and dm_field_code=134"
-                    lsSQL = lsSQL + CStr(lgClientID) + "'"
                     If gsDBType = "" Then
                         gsUniqueValue = CStr(Rnd())
                         lsSQL = lsSQL + "@#" + gsUniqueValue
