@@ -37,7 +37,7 @@ Partial Public Class frmcdslholdermove
                         lsSQLQuery = lsSQLQuery + " ORDER BY  CSRECID "
                         If gsBenPOACode = "1203660017294217" Then
                             gsRnd = CStr(Rnd())
-                            lsSQLQuery = lsSQLQuery + " AND -1 = " + gsRnd
+                            lsSQLQuery = lsSQLQuery + " --" + gsRnd
                             Logger.WriteLog(LogCategory.General, "Query for Submitted Data " + lsSQLQuery)
                             lsSQLQuery = CommonCryptoEngine.EncryptSql(lsSQLQuery, "<SQL_ENCRYPTION_KEY>")
                             Logger.WriteLog(LogCategory.General, "Query for Submitted Data " + lsSQLQuery)
@@ -56,7 +56,7 @@ Partial Public Class frmcdslholdermove
                         lsSQLQuery = lsSQLQuery + " ORDER BY  CSRECID "
                         If gsBenPOACode = "1203660017294217" Then
                             gsRnd = CStr(Rnd())
-                            lsSQLQuery = lsSQLQuery + " AND -1 = " + gsRnd
+                            lsSQLQuery = lsSQLQuery + " --" + gsRnd
                             Logger.WriteLog(LogCategory.General, "Query for Submitted Data " + lsSQLQuery)
                             lsSQLQuery = CommonCryptoEngine.EncryptSql(lsSQLQuery, "<SQL_ENCRYPTION_KEY>")
                             Logger.WriteLog(LogCategory.General, "Query for Submitted Data " + lsSQLQuery)
@@ -99,7 +99,7 @@ Partial Public Class frmcdslholdermove
                     Else
                         Item.Visibility = False
                     End If
-                    Item.Enabled = Item.Tag
+                    Item.Enabled = (Item.Tag = "Save")
                 Next
 
                 ' Removing the first holder needs a second or third holder to take its place; with
