@@ -11,10 +11,10 @@ Partial Public Class frmcdslholdermove
 
     Public Sub VerifyPAN(ByVal lcfieldname As String)
         Try
-            ' Show is not modal and returns at once, so the combined code below is built from the
-            ' codes held when the form opens, not after it is used.
+            ' ShowDialog is modal and returns when the form closes, so the combined code below is
+            ' built from the codes held after it is used.
             frmPanverification.SetParam(lcfieldname, lnMainAccount)
-            frmPanverification.Show()
+            frmPanverification.ShowDialog()
 
             If lcfieldname = "lefhpn" Then
                 ' Each branch joins the first, second and third holder codes in that order,
@@ -41,9 +41,9 @@ Partial Public Class frmcdslholdermove
             lcRetValue = "SELECT CUSTNAME FROM MSAJAG.INVESMASTREMS "
             lcRetValue = lcRetValue & " left outer join tbl_custom_zensatro_udf "
             lcRetValue = lcRetValue & " on INVESMASTREMS.custcd=tbl_custom_zensatro_udf.custcd"
-            ' Only empty strings match here. A NULL nominee1, for example from a customer with no
-            ' row in the joined table, fails the test and leaves the customer out.
-            lcRetValue = lcRetValue & " where tbl_custom_zensatro_udf.nominee1='' and othername=''"
+            ' A NULL nominee1, for example from a customer with no row in the joined table, is
+            ' treated as an empty string here.
+            lcRetValue = lcRetValue & " where COALESCE(tbl_custom_zensatro_udf.nominee1,'')='' and othername=''"
             lcRetValue = lcRetValue & " and othersurname=''"
 
             If pcApplicationName = "EVTARIA" Then
@@ -65,8 +65,9 @@ Partial Public Class frmcdslholdermove
             loFrmComBrow.pcBrowQuery = lcRetValue
             loFrmComBrow.mbmultivalue = True ' Sup-740
             Dim lres As DialogResult
-            lres = loFrmComBrow.ShowDialog(Me)
+            loFrmComBrow.StartPosition = FormStartPosition.Manual
             loFrmComBrow.Location = New Point(100, 200)
+            lres = loFrmComBrow.ShowDialog(Me)
             ' Selected values come back joined by ChrW(29).
             Dim lcTempStr As String() = Split(loFrmComBrow.pcBrowRetString, ChrW(29), , vbTextCompare)
 
