@@ -346,7 +346,7 @@ Partial Public Class frmcdslholdermove
 
                             dt_sh = DataHelper.GetData(cdsssfm, tx.ConnString, tx.DbProvider, tx.DbNames(0), lcPanUpd, tx.ActionType)
 
-                            If dt_sh.Rows.Count < 0 Then
+                            If dt_sh.Rows.Count > 0 Then
                                 For i = 0 To dt_sh.Rows.Count - 1
                                     If lcfirm.Trim <> "" Then
                                         rm = rm + dt_sh.Rows(i)("CLIENT_CD").ToString + ","
@@ -452,7 +452,7 @@ Partial Public Class frmcdslholdermove
                         cdsssfm = cdsssfm & ",-1 'SEQ_NO',CLI_TYPE"
                         cdsssfm = cdsssfm & "  from client_detcdsl"
                         cdsssfm = cdsssfm & ""
-                        cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription, "'", "''") & "'"
+                        cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim, "'", "''") & "'"
                         ' Excludes the current code by comparing it against the trimmed CLIENT_CD,
                         ' so padding in the stored code does not stop the exclusion.
                         cdsssfm = cdsssfm & " and TRIM(CLIENT_CD)<>'" & Replace(lccsdlcde, "'", "''") & "'"
@@ -475,7 +475,7 @@ Partial Public Class frmcdslholdermove
                             cdsssfm = cdsssfm & ""
                         End If
                         cdsssfm = cdsssfm & "" & Replace(lcfirm, "'", "''") & "'"
-                        cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription, "'", "''") & "'"
+                        cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim, "'", "''") & "'"
                         cdsssfm = cdsssfm & " and trim(client_cd)<>'" & Replace(lccsdlcde, "'", "''") & "'"
                         ' For a JT3 holder with no firm, the query is rebuilt without the firm
                         ' value.
@@ -490,7 +490,7 @@ Partial Public Class frmcdslholdermove
                             Else
                                 cdsssfm = cdsssfm & ""
                             End If
-                            cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription, "'", "''") & "'"
+                            cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim, "'", "''") & "'"
                             cdsssfm = cdsssfm & " and trim(client_cd)<>'" & Replace(lccsdlcde, "'", "''") & "'"
                         End If
                     End If
@@ -502,7 +502,7 @@ Partial Public Class frmcdslholdermove
                         cdsssfm = cdsssfm & "  from client_detcdsl"
                         cdsssfm = cdsssfm & ""
                         cdsssfm = cdsssfm & ""
-                        cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription, "'", "''") & "'"
+                        cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim, "'", "''") & "'"
                         cdsssfm = cdsssfm & " and TRIM(CLIENT_CD)<>'" & Replace(lccsdlcde, "'", "''") & "'"
                         cdsssfm = cdsssfm & "" & Replace(tx.UccClientForm.lcuccclientcategory, "'", "''") & "'"
                         If Not lcInst Then
@@ -517,7 +517,7 @@ Partial Public Class frmcdslholdermove
                         cdsssfm = cdsssfm & "  from client_detcdsl"
                         cdsssfm = cdsssfm & ""
                         cdsssfm = cdsssfm & ""
-                        cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription, "'", "''") & "'"
+                        cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim, "'", "''") & "'"
                         cdsssfm = cdsssfm & " and trim(client_cd)<>'" & Replace(lccsdlcde, "'", "''") & "'"
                         cdsssfm = cdsssfm & "" & Replace(tx.UccClientForm.lcuccclientcategory, "'", "''") & "'"
                         cdsssfm = cdsssfm & ""
@@ -619,7 +619,7 @@ Partial Public Class frmcdslholdermove
                             cdsssfm = cdsssfm & "  from client_detcdsl"
                             cdsssfm = cdsssfm & ""
                             cdsssfm = cdsssfm & ""
-                            cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription, "'", "''") & "'"
+                            cdsssfm = cdsssfm & " where PAN='" & Replace(tx.UccClientForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim, "'", "''") & "'"
                             cdsssfm = cdsssfm & " and trim(client_cd)<>'" & Replace(lccsdlcde, "'", "''") & "'"
                             cdsssfm = cdsssfm & ""
                             cdsssfm = cdsssfm & ""
