@@ -190,7 +190,7 @@ Partial Public Class frmcdslholdermove
 
             lcSql = "SELECT * FROM " & _
              "   holdings  " & _
-             " WHERE cdslboid = '" & Replace(loUsrNSDLDetails.ctxtnsdldpid.Text, "'", "''") & "'"
+             " WHERE cdslboid = '" & Replace(loUsrCDSLDetails.ctxtcdslboid.Text, "'", "''") & "'"
             If gcservicemode = "Y" Then
                 gcrandomno = CStr(Rnd())
                 lcSql = lcSql & "--" & gcrandomno
