@@ -118,7 +118,7 @@ Partial Public Class frmcdslholdermove
     Private Sub Browse() Handles Me.c9b678b4bf58019a54495398efb981ab2
 
         Try
-            Dim objBrowse As New FrmCommonBrowse
+            Using objBrowse As New FrmCommonBrowse
             With objBrowse
                 .pcBrowFormCap = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2992079) & Me.Text
                 .pcBrowseoption = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1916794)
@@ -147,6 +147,7 @@ Partial Public Class frmcdslholdermove
                 ' The holder id goes first and the id code second.
                 Call loaddata(lcCDSLHOLDERIDValue, lcCDSLIDCode)
             End If
+            End Using
         Catch ex As Exception
             ex.HandleOnSilentForWebService(Me)
         End Try
@@ -215,7 +216,7 @@ Partial Public Class frmcdslholdermove
     Private Sub BrowseEdit() Handles Me.ce83c8e5181f0f67b8a13db35ea25f22a
 
         Try
-            Dim objBrowse As New FrmCommonBrowse
+            Using objBrowse As New FrmCommonBrowse
             With objBrowse
                 .pcBrowFormCap = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1919051) & Me.Text
                 .pcBrowseoption = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1916794)
@@ -239,6 +240,7 @@ Partial Public Class frmcdslholdermove
 
                 Call loaddata(lcCDSLHOLDERIDValue, lcCDSLIDCode)
             End If
+            End Using
         Catch ex As Exception
             ex.HandleOnSilentForWebService(Me)
         End Try
