@@ -41,7 +41,7 @@ Partial Class frmcdslholdermove
                     loGrid.Columns(2).Width = 5
                     loGrid.Columns(2).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
                     loGrid.Columns(2).FieldName = "ChgAmount"
-                    loGrid.Columns(2).DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+                    loGrid.Columns(2).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
                     loGrid.BestFitColumns()
                     loGrid.OptionsView.ColumnAutoWidth = True
                     loGrid.OptionsBehavior.AllowAddRows = DevExpress.Utils.DefaultBoolean.True
@@ -128,7 +128,7 @@ Partial Class frmcdslholdermove
                             End If
                             DtTable = MakeDtTble(str, gCdsConn, msubSoftAuthenticate, gblnCDSCMakerChecker(0), errorMsg, gstrConnectionMode)
                             If DtTable.Rows.Count > 0 Then
-                                loUsrNSDLDetails.grvwnsdlfeesdetails.OptionsBehavior.Editable = True
+                                loUsrNSDLDetails.grvwnsdlsmsdetails.OptionsBehavior.Editable = True
                                 loUsrNSDLDetails.grconnsdlsmsdetails.DataSource = DtTable.DefaultView
                             End If
                         End If
@@ -193,12 +193,12 @@ Partial Class frmcdslholdermove
                     lgrvwdmatnsdlpoadet.Columns(4).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
                     lgrvwdmatnsdlpoadet.Columns(5).Caption = "Effective Date"
                     lgrvwdmatnsdlpoadet.Columns(5).Width = 35
-                    lgrvwdmatnsdlpoadet.Columns(5).FieldName = "calcEffectivedate"
+                    lgrvwdmatnsdlpoadet.Columns(5).FieldName = "NSDLCEffectivedate"
                     lgrvwdmatnsdlpoadet.Columns(5).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
                     lgrvwdmatnsdlpoadet.Columns(5).OptionsColumn.AllowEdit = False
                     lgrvwdmatnsdlpoadet.Columns(6).Caption = "Revoke Dte"
                     lgrvwdmatnsdlpoadet.Columns(6).Width = 35
-                    lgrvwdmatnsdlpoadet.Columns(6).FieldName = "calcrevokedate"
+                    lgrvwdmatnsdlpoadet.Columns(6).FieldName = "NSDLCRevokedate"
                     lgrvwdmatnsdlpoadet.Columns(6).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
                     lgrvwdmatnsdlpoadet.Columns(6).OptionsColumn.AllowEdit = False
                     lgrvwdmatnsdlpoadet.Columns(7).Caption = "SLst"
@@ -247,7 +247,7 @@ Partial Class frmcdslholdermove
                     '++ NSDL HOLDER MASTER MODIFICATION CONTROL DETAIL SCREEN GRID DESIGN
                     Dim lgrvwdmatnsdlcoparcener As DevExpress.XtraGrid.Views.Grid.GridView = loUsrNSDLDetails.grvwnsdlcoparcener
                     '* Fields setting grid view
-                    lgrvwdmatnsdlcoparcener.Columns(COP_SL_NO).DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+                    lgrvwdmatnsdlcoparcener.Columns(COP_SL_NO).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
                     lgrvwdmatnsdlcoparcener.OptionsBehavior.AllowAddRows = DevExpress.Utils.DefaultBoolean.True
                     If lgrvwdmatnsdlcoparcener.RowCount = 0 Then
                         str = ""
