@@ -40,6 +40,7 @@ Partial Public Class frmcdslholdermove
                 Logger.WriteLog(LogCategory.Debug, "" & lsQuery)
             End If
             ldtData = modDatabase.GetDataTable(lsQuery, modGlobal.gstrConnectionString, modGlobal.gstrUserName, modGlobal.garrDatabase(0), lsError, modGlobal.gstrDbType)
+            If lsError <> "" Then modGlobal.ShowError(New Exception(lsError), Nothing)
             ' A null or empty result leaves this repository and the column's editor as they were.
             ' The list is not cleared.
             If ldtData IsNot Nothing AndAlso ldtData.Rows.Count > 0 Then
@@ -72,6 +73,7 @@ Partial Public Class frmcdslholdermove
                 Logger.WriteLog(LogCategory.Debug, "" & lsQuery)
             End If
             ldtData = modDatabase.GetDataTable(lsQuery, modGlobal.gstrConnectionString, modGlobal.gstrUserName, modGlobal.garrDatabase(0), lsError, modGlobal.gstrDbType)
+            If lsError <> "" Then modGlobal.ShowError(New Exception(lsError), Nothing)
             If ldtData IsNot Nothing AndAlso ldtData.Rows.Count > 0 Then
                 With repoglukra2
                     .DataSource = Nothing
@@ -96,6 +98,7 @@ Partial Public Class frmcdslholdermove
                 Logger.WriteLog(LogCategory.Debug, "" & lsQuery)
             End If
             ldtData = modDatabase.GetDataTable(lsQuery, modGlobal.gstrConnectionString, modGlobal.gstrUserName, modGlobal.garrDatabase(0), lsError, modGlobal.gstrDbType)
+            If lsError <> "" Then modGlobal.ShowError(New Exception(lsError), Nothing)
             If ldtData IsNot Nothing AndAlso ldtData.Rows.Count > 0 Then
                 With repoglukra3
                     .DataSource = Nothing
@@ -120,6 +123,7 @@ Partial Public Class frmcdslholdermove
                 Logger.WriteLog(LogCategory.Debug, "" & lsQuery)
             End If
             ldtData = modDatabase.GetDataTable(lsQuery, modGlobal.gstrConnectionString, modGlobal.gstrUserName, modGlobal.garrDatabase(0), lsError, modGlobal.gstrDbType)
+            If lsError <> "" Then modGlobal.ShowError(New Exception(lsError), Nothing)
             If ldtData IsNot Nothing AndAlso ldtData.Rows.Count > 0 Then
                 With repoglukra4
                     .DataSource = Nothing
@@ -144,6 +148,7 @@ Partial Public Class frmcdslholdermove
                 Logger.WriteLog(LogCategory.Debug, "" & lsQuery)
             End If
             ldtData = modDatabase.GetDataTable(lsQuery, modGlobal.gstrConnectionString, modGlobal.gstrUserName, modGlobal.garrDatabase(0), lsError, modGlobal.gstrDbType)
+            If lsError <> "" Then modGlobal.ShowError(New Exception(lsError), Nothing)
             If ldtData IsNot Nothing AndAlso ldtData.Rows.Count > 0 Then
                 With repoglukra5
                     .DataSource = Nothing
