@@ -222,6 +222,8 @@ Partial Public Class frmcdslholdermove
                     Me.DxValidationProvider1.DisableValidation()
                     Me.loUsrGenInfo.DxValidationProvider1.DisableValidation()
                     If strFormModuleName = "" Then
+                        Me.DxValidationProvider1.EnableValidation()
+                        Me.loUsrGenInfo.DxValidationProvider1.EnableValidation()
                         Exit Sub
                     End If
                     ' With Option Compare Text, "add" in any case also matches. The form is saved
@@ -308,6 +310,7 @@ Partial Public Class frmcdslholdermove
                 objfrmquicksearch.mcloption = "mnuCdslholder"
                 ' ShowDialog is modal: this handler waits until the search window closes.
                 Dim dd As DialogResult = objfrmquicksearch.ShowDialog()
+                objfrmquicksearch.Dispose()
 
             End If
         Catch e1 As Exception
