@@ -56,10 +56,10 @@ Partial Public Class frmcdslholdermove
                     For Each objControls In BarManagerdata.Items
 
                         If Not objControls.ForeColor.Name = "" Then
-                            If objControls.ForeColor = "Red" Then
-                                objControls.ForeColor = False
+                            If objControls.ForeColor.Name = "Red" Then
+                                objControls.Enabled = False
                             Else
-                                objControls.ForeColor = True
+                                objControls.Enabled = True
                             End If
                         End If
                     Next
@@ -67,10 +67,10 @@ Partial Public Class frmcdslholdermove
                     For Each objControls As Object In BarManagerdata.Items
 
                         If Not objControls.ForeColor.Name = "" Then
-                            If objControls.ForeColor = "Red" Or objControls.ForeColor = "DarkRed" Then
-                                objControls.ForeColor = False
+                            If objControls.ForeColor.Name = "Red" Or objControls.ForeColor.Name = "DarkRed" Then
+                                objControls.Enabled = False
                             Else
-                                objControls.ForeColor = True
+                                objControls.Enabled = True
                             End If
                         End If
                     Next
