@@ -31,7 +31,7 @@ Partial Public Class frmcdslholdermove
                     Else
                         x.Checked = False
                     End If
-                    x.Visibility = x.Name
+                    x.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
                 Next
                 ' These three move routines run only after the bar items are set, so they see the
                 ' single-click delete state.
@@ -70,7 +70,7 @@ Partial Public Class frmcdslholdermove
                     Else
                         x.Checked = False
                     End If
-                    x.Visibility = x.Name
+                    x.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
                 Next
                 Me.KNOMDetailsMove()
                 Me.KCDSLHValueDetailsMove()
@@ -128,6 +128,8 @@ Partial Public Class frmcdslholdermove
             End If
         Catch ex As Exception
             ShowErrorMessage(ex, Nothing)
+        Finally
+            lobjPincode.Dispose()
         End Try
     End Sub
 
