@@ -24,8 +24,15 @@ Partial Public Class frmcdslholdermove
          Dim msg6an As String = Me.GetResourceManager.GetString("msg6an")
          Dim msg9a As String = Me.GetResourceManager.GetString("msg9a")
          ' An empty field skips every check and is accepted. Text shorter than ten characters
-         ' makes Substring throw, and the Catch logs it without setting e.Cancel.
+         ' is rejected before the parts are checked.
          If sender.Text.ToString <> "" Then
+
+            If sender.Text.ToString.Length < 10 Then
+               DevExpress.XtraEditors.XtraMessageBox.Show(Me.GetResourceManager.GetString("rmsg24a"), Me.GetResourceManager.GetString("msg"))
+               e.Cancel = True
+               sender.Focus()
+               Return
+            End If
 
             ' Parts are checked in order: characters 0-4, then 5-8, then 9. The first failing part
             ' returns, so only one message shows.
