@@ -22,7 +22,7 @@ Partial Public Class frmcdslholdermove
         Dim dt As New DataTable
         lsql = ""
         ' Any exception, from a failed query or a column name the grid lacks, ends in the Catch
-        ' below with no action. The caller gets no error, and that column keeps whatever editor it
+        ' below, which logs it and shows the message. That column keeps whatever editor it
         ' had before.
         Try
             Select Case lcoption
@@ -304,7 +304,8 @@ Partial Public Class frmcdslholdermove
                     loUsrCDSLDetails.grvwcdslholderdt.Columns("FAYREASON").ColumnEdit = repolecdslholderreason
             End Select
         Catch ex As Exception
-
+            Logger.WriteLog(LogCategory.Information, "showcdslrepository " & lcoption & " : " & ex.ToString())
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "showcdslrepository " & lcoption, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
