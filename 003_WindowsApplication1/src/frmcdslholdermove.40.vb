@@ -78,6 +78,8 @@ Partial Public Class frmcdslholdermove
             End If
         Catch ex As Exception
             handleException(ex, Nothing)
+        Finally
+            lofrmComsrc.Dispose()
         End Try
 
     End Sub
@@ -133,7 +135,7 @@ Partial Public Class frmcdslholdermove
 
                 End If
             End If
-            dtb.Dispose()
+            If Not dtb Is Nothing Then dtb.Dispose()
             Call setCDSLGrids("ShowCDSLOtherHolderdt")
             ' Repository editors are attached only while the grid has a data source.
             If Not loUsrCDSLDetails.grconcdslholderdt.DataSource Is Nothing Then
