@@ -54,10 +54,6 @@ Partial Public Class frmcdslholdermove
             Dim strtkrechk As String = lc.getcdslholderdetails(glLoginId, 2, "", ccomclno, tabstrailervalidatedetails(5403), 0, gnlYear)
 
             dtcdslholderdata = LDfetchdata(strtkrechk, gnlYear)
-            loUsrCDSLDetails.btnshpanverify.Enabled = True
-            loUsrCDSLDetails.btnthpanverify.Enabled = True
-            loUsrGenInfo.Btngenepanverify.Enabled = True
-            loUsrCDSLDetails.grvwcdslholderdt.OptionsBehavior.Editable = True
             If dtcdslholderdata IsNot Nothing Then
 
                 If dtcdslholderdata.Rows.Count > 0 Then
@@ -79,6 +75,10 @@ Partial Public Class frmcdslholdermove
             End If
             ' Edit-mode enabling starts only after the status check, so a refused status never
             ' reaches it.
+            loUsrCDSLDetails.btnshpanverify.Enabled = True
+            loUsrCDSLDetails.btnthpanverify.Enabled = True
+            loUsrGenInfo.Btngenepanverify.Enabled = True
+            loUsrCDSLDetails.grvwcdslholderdt.OptionsBehavior.Editable = True
             EnableDisablegrids(True)
             tabmakeredit = tabstrailervalidatedetails(149407)
             loUsrGenInfo.Btngenepanverify.Enabled = True
