@@ -247,6 +247,8 @@ Partial Class frmcdslholdermove
                 lsHolderMoveRemarks &= IIf(chkdeleteshholder.Checked, Factory.ScriptHelpers.Chilkat.[Global].lcDeleteText, "Transfer") & " " & ctxtreason2ndhoolder.Text & " " & ddpdateof2ndholder.Text & " "
                 lsHolderMoveRemarks &= IIf(chkdeletethholder.Checked, Factory.ScriptHelpers.Chilkat.[Global].lcDeleteText, "Transfer") & " " & ctxtreasonthholder.Text & " " & ddpdateofthirdholder.Text & " " & Factory.ScriptHelpers.Chilkat.[Global].lcRemarksSuffix
                 loUsrCDSLDetails.ctxtcdsluidnumber.Text = loUsrCDSLDetails.ctxtcdslshUID.Text
+                loUsrCDSLDetails.leUIDFlag.EditValue = loUsrCDSLDetails.leSHUIDFlag.EditValue
+                loUsrCDSLDetails.leUIDFlag.Text = loUsrCDSLDetails.leSHUIDFlag.Text
                 loUsrCDSLDetails.ctxtcdslpermanentaddr1.Text = loUsrCDSLDetails.ctxtcdslshaddress1.Text
                 loUsrCDSLDetails.ctxtcdslpermanentaddr2.Text = loUsrCDSLDetails.ctxtcdslshaddress2.Text
                 loUsrCDSLDetails.ctxtcdslpermanentaddr3.Text = loUsrCDSLDetails.ctxtcdslshaddress3.Text
@@ -255,7 +257,17 @@ Partial Class frmcdslholdermove
                 loUsrCDSLDetails.ctxtcdslpermanentstate.Text = loUsrCDSLDetails.ctxtcdslshstate.Text
                 loUsrCDSLDetails.ctxtcdslpermanentcity.Text = loUsrCDSLDetails.ctxtcdslshcity.Text
                 loUsrCDSLDetails.ctxtcdslpermanentpin.Text = loUsrCDSLDetails.ctxtcdslshpincode.Text
-                loUsrCDSLDetails.ctxtcdslperfax.Text = loUsrCDSLDetails.ctxtcdslshemailid.Text
+                loUsrCDSLDetails.ctxtcdslcorraddress1.Text = loUsrCDSLDetails.ctxtcdslshaddress1.Text
+                loUsrCDSLDetails.ctxtcdslcorraddress2.Text = loUsrCDSLDetails.ctxtcdslshaddress2.Text
+                loUsrCDSLDetails.ctxtcdslcorraddress3.Text = loUsrCDSLDetails.ctxtcdslshaddress3.Text
+                loUsrCDSLDetails.lecdslcorrcountry.EditValue = loUsrCDSLDetails.lecdslshcountry.EditValue
+                loUsrCDSLDetails.lecdslcorrcountry.Text = loUsrCDSLDetails.lecdslshcountry.Text
+                loUsrCDSLDetails.ctxtcdslcorrstate.Text = loUsrCDSLDetails.ctxtcdslshstate.Text
+                loUsrCDSLDetails.ctxtcdslcorrcity.Text = loUsrCDSLDetails.ctxtcdslshcity.Text
+                loUsrCDSLDetails.ctxtcdslcorrpincode.Text = loUsrCDSLDetails.ctxtcdslshpincode.Text
+                loUsrCDSLDetails.ctxtcdslcorrtelephone.Text = loUsrCDSLDetails.ctxtcdslshmoboleno.Text
+                loUsrCDSLDetails.ctxtcdslcorremail.Text = loUsrCDSLDetails.ctxtcdslshemailid.Text
+                loUsrCDSLDetails.ctxtcdslIsdNo1.Text = loUsrCDSLDetails.ctxtshcdslisdno.Text
                 loUsrCDSLDetails.ctxtcdslfatherhusbandname.Text = ""
                 loUsrCDSLDetails.ddpcdsldob.Text = loUsrCDSLDetails.ddpcdslshdob.Text
                 loUsrCDSLDetails.ctxtcdslsuffix.Text = loUsrCDSLDetails.ctxtcdslshsuffix.Text
@@ -294,7 +306,7 @@ Partial Class frmcdslholdermove
                 loUsrCDSLDetails.ctxtshcdslisdno.Text = ""
                 loUsrCDSLDetails.ctxtcdslshmoboleno.Text = ""
                 loUsrCDSLDetails.ctxtcdslshReasoncode.Text = ""
-                loUsrCDSLDetails.ctxtshcdslisdno.Text = ""
+                loUsrCDSLDetails.ctxtcdslshemailid.Text = ""
             End If
             ' This second step sees the slots as the first step left them. After a three-holder
             ' promotion the third slot is already blank, so this branch cannot match. The ticks
