@@ -101,9 +101,11 @@ Partial Public Class frmcdslholdermove
             tbltopclientcd = Getdatatablevalues(lcquery, SqlPassword, CipherSqlString, ConnectionStrings(0), lcerror, SqlCipherMode)
             If Not tbltopclientcd Is Nothing Then
                 If tbltopclientcd.Rows.Count > 0 Then
-                    ' With zero rows or a Nothing result, the grid keeps whatever DataSource it
-                    ' already had.
+                    ' With zero rows the grid is cleared. With a Nothing result it keeps whatever
+                    ' DataSource it already had.
                     loUsrCDSLDetails.grConcdslholder.DataSource = tbltopclientcd.DefaultView
+                Else
+                    loUsrCDSLDetails.grConcdslholder.DataSource = Nothing
                 End If
             End If
 
@@ -153,6 +155,8 @@ Partial Public Class frmcdslholdermove
             If Not tbltopclientcd Is Nothing Then
                 If tbltopclientcd.Rows.Count > 0 Then
                     loUsrCDSLDetails.grConcdslboasnames.DataSource = tbltopclientcd.DefaultView
+                Else
+                    loUsrCDSLDetails.grConcdslboasnames.DataSource = Nothing
                 End If
             End If
             ' The grid is configured even when no rows came back.
@@ -243,10 +247,23 @@ Partial Public Class frmcdslholdermove
                     ' below shows it.
                     lnAccounttype = tblcdslholderdetailsbyclno.Rows(0).Item("noofholder")
                     lcfirmnumber = Trim(tblcdslholderdetailsbyclno.Rows(0).Item("franchisecode").ToString)
+                Else
+                    lcoriginalfhdp = ""
+                    lcoriginalfhdpcmid = ""
+                    lcoriginalfhdptype = ""
+                    lcoriginalfhclientcd = ""
+                    lcuccclientcategory = ""
+                    lnAccounttype = 0
+                    lcfirmnumber = ""
+                    ctxtclientcode.Text = ""
+                    ctxtactype.Text = ""
+                    ctxtfhname.Text = ""
+                    ctxtshname.Text = ""
+                    ctxtthname.Text = ""
                 End If
 
                 ' These run whenever the lookup returned a table, even one with no rows, so they
-                ' see the text boxes exactly as filled above.
+                ' see the text boxes exactly as filled or cleared above.
                 ShowGeneralinfo()
                 ShowKRADetails()
                 ShowFatcaDetails()
