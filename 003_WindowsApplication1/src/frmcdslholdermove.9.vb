@@ -101,7 +101,7 @@ Partial Public Class frmcdslholdermove
 				stquery = stquery + "and c.clisequenceno =a.clisequenceno (+) and c.clisequenceno =b.clisequenceno(+)  "
 				' cc.centercode(+) keeps the client row when its account-opening branch has no
 				' entry in lmasbrancdscl, and CENTERDESC is then null.
-				stquery = stquery + "and cc.centercode(+) =c.cliFfacctopeningbranchcode and d.cliclientcode=c.cliclientcode(+)  "
+				stquery = stquery + "and cc.centercode(+) =c.cliFfacctopeningbranchcode and d.cliclientcode(+)=c.cliclientcode  "
 				' Single quotes in the company code are doubled in the same way, and only rows of
 				' the current company are returned.
 				stquery = stquery + "and c.clicomcode='" + Replace(mscompanycode, "'", "''") + "' "
@@ -162,7 +162,7 @@ Partial Public Class frmcdslholdermove
 						   "c.ACCWCHQUPLOAD," +
 						   "c.OPTONOMSAMEASCLIFALG," +
 						   "(case when nvl(c.CLISIGNATUREFLAG ,0) = 1 then 'Y' when nvl(c.CLISIGNATUREFLAG,0) = 0 then 'N' when nvl(c.CLISIGNATUREFLAG ,0) = '' then 'N' else 'N' end) as CLISIGNATUREFLAG," +
-						  " c.CLIREGELEMODE,c.LOCATIONCODE,b.CHECKERSCODE,b.RECCHECKERSCODE," +
+						  " c.CLIREGELEMODE,c.LOCATIONCODE,a.CHECKERSCODE,b.RECCHECKERSCODE," +
 						  " (select refstname from lmasref where refcategory='OptOnlineOnfflag' and refslno=c.cliregmode) as cliregmodename," +
 						  " C.CLIREGPROACCTYPE as regproacctype,C.CLIREGPROACCNO as regproacno,C.CLIREGPROACCNAME  as regproaccname,C.CLIREGPROADDDETL as regproaccadd," +
 						  " (case when nvl(c.custodianProConFlag,0) = 1 then 'Y' when nvl(c.custodianProConFlag,0) = 0 then 'N' when nvl(c.custodianProConFlag,0) = '' then 'N' else 'N' end) as custodianProConFlag," +
@@ -179,7 +179,7 @@ Partial Public Class frmcdslholdermove
 						 "where  c.clisequenceno = '" + Replace(ccomclno, "'", "''") + "' "
 				stquery = stquery + "and a.CHECKERSCODE=b.RECCHECKERSCODE "
 				stquery = stquery + "and c.clisequenceno =a.clisequenceno (+) and c.clisequenceno =b.clisequenceno(+) "
-				stquery = stquery + "and cc.centercode(+) =c.cliFfacctopeningbranchcode and d.cliclientcode=c.cliclientcode(+) "
+				stquery = stquery + "and cc.centercode(+) =c.cliFfacctopeningbranchcode and d.cliclientcode(+)=c.cliclientcode "
 				stquery = stquery + "and c.clicomcode='" + Replace(mscompanycode, "'", "''") + "' "
 				If CommonModule.UserAccessLevel = CommonModule.AccessLevel.Branch Then stquery = stquery + CommonModule.GetBranchCondition("", "cliFfacctopeningbranchcode")
 
@@ -209,19 +209,19 @@ Partial Public Class frmcdslholdermove
 						loUsrGenInfo.ctxtGenmiddlename.Text = ds.Rows(0)("clibenfname").ToString().Trim()
 						loUsrGenInfo.ctxtGenlastname.Text = ds.Rows(0)("clibenmname").ToString().Trim()
 						' The value as stored goes to AccessibleDescription and the decrypted
-						' value goes to Text. The PAN test below reads the stored form.
+						' value goes to Text. The PAN test below reads the decrypted form.
 						loUsrGenInfo.ctxtGenmobileno.Properties.AccessibleDescription = ds.Rows(0)("clibenlname").ToString().Trim()
 						loUsrGenInfo.ctxtGenmobileno.Text = CommonModule.GetDecrytedString("", ds.Rows(0)("clibenlname").ToString().Trim())
 						loUsrGenInfo.ctxtGenisdstdno.Text = ds.Rows(0)("climapinid").ToString().Trim()
 						loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription = ds.Rows(0)("cliglpcode").ToString().Trim()
 						loUsrGenInfo.ctxtGenpan.Text = CommonModule.GetDecrytedString("", ds.Rows(0)("cliglpcode").ToString().Trim())
-						If (loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() <> "") Then
-							' Substring(3, 1) needs at least four characters, so a stored value of
+						If (loUsrGenInfo.ctxtGenpan.Text.Trim() <> "") Then
+							' Substring(3, 1) needs at least four characters, so a decrypted value of
 							' one to three characters throws and the outer Catch abandons the rest
-							' of the load. The test reads the stored value held in
-							' AccessibleDescription, not the decrypted text in the box. A fourth
+							' of the load. The test reads the decrypted text in the box, not the
+							' stored value held in AccessibleDescription. A fourth
 							' character of "C" selects the entity label.
-							If (loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Substring(3, 1) = "C") Then
+							If (loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1) = "C") Then
 								loUsrGenInfo.lblcdslfirmnameforld.Text = "Constitution of the Entity"
 							Else
 								loUsrGenInfo.lblcdslfirmnameforld.Text = "Firm Name (If Applicable)"
@@ -339,8 +339,8 @@ Partial Public Class frmcdslholdermove
 					End If
 
 					loUsrGenInfo.ctxtIPaddress.Text = ds.Rows(0)("clioffresiresino").ToString().Trim()
-					loUsrGenInfo.ctxtLongitude.Text = ds.Rows(0)("cliochresistate").ToString().Trim()
-					loUsrGenInfo.ctxtLatitude.Text = ds.Rows(0)("cliochcorrstate").ToString().Trim()
+					loUsrGenInfo.ctxtLongitude.Text = ds.Rows(0)("cliglongitude").ToString().Trim()
+					loUsrGenInfo.ctxtLatitude.Text = ds.Rows(0)("clilatitude").ToString().Trim()
 
 				End If
 			End With
