@@ -90,7 +90,7 @@ Partial Public Class frmcipscorebranchmaster
     ''' </summary>
     Private Sub FrmEditToolStrip() Handles Me.FrmEditClick
         strBrowsequery = ocompany.getCipscorebranchmaster(PcCompany, 3, "", "", PcUserId)
-        Dim objBrowse As New FrmCommonBrowse
+        Using objBrowse As New FrmCommonBrowse
         Dim ArrRetVal() As String
         With objBrowse
             .pcBrowFormCap = StringTable.Lookup(4194) & Me.Text
@@ -103,6 +103,7 @@ Partial Public Class frmcipscorebranchmaster
             If .pcBrowRetString Is Nothing Then Exit Sub
         End With
         ArrRetVal = Split(objBrowse.pcBrowRetString, StringTable.Lookup(4386))
+        End Using
     End Sub
 
     Private Sub Frmsave() Handles Me.FrmSaveClick
