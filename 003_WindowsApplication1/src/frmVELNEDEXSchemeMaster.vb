@@ -41,7 +41,6 @@ Public Class frmVELNEDEXSchemeMaster
         ' This works because KeyPreview is on, so Escape reaches the form from any control and
         ' leads to the same prompt as the Cancel button.
         If e.KeyChar = Chr(Keys.Escape) Then
-            Btnclickstate = "D"
             RaiseEvent btnCancel()
         End If
     End Sub
@@ -117,9 +116,11 @@ Public Class frmVELNEDEXSchemeMaster
             ' lcerror carries a two-character status, "00" on success, followed by the message
             ' text starting at index 3.
             myOracleDR = tcon.LD_DataReader(lcQuery, ConClient, Ccds.Ccd, lcObjClsEventDTO(0), lcerror, Nothing, Accesstoken)
-            If lcerror.Trim.Substring(0, 2) <> "00" Then
-                XtraMessageBox.Show(lcerror.Substring(3).Trim(), "Error - " + Me.Text, MessageBoxButtons.OK)
+            If lcerror.Trim.Length >= 2 AndAlso lcerror.Trim.Substring(0, 2) <> "00" Then
+                XtraMessageBox.Show(Mid(lcerror, 4).Trim(), "Error - " + Me.Text, MessageBoxButtons.OK)
+                Exit Sub
             End If
+            If myOracleDR Is Nothing Then Exit Sub
             'check values exist or not in database
             'this section for one table (no details)
             If Not myOracleDR.HasRows() Then 'Checking values is there or not
@@ -371,6 +372,7 @@ Public Class frmVELNEDEXSchemeMaster
                 Ldcom.LD_EnableChange(Me, False)
 
                 DNFillDisplay.Enabled = True
+                Btnclickstate = ""
             End If
         ElseIf MsgBdus = vbNo Then
             Ldcom.LD_EnableChange(Me, True)     ''''''''''Block{ Common }
@@ -378,7 +380,6 @@ Public Class frmVELNEDEXSchemeMaster
             ' "No" returns to editing. The code field is re-enabled only when the record was being
             ' added.
             ctxtSchemeCode.Enabled = IIf(Btnclickstate = "A", True, False)
-            Btnclickstate = "D"
         ElseIf MsgBdus = vbCancel Then
             Btnclickstate = "D"
 
@@ -586,6 +587,7 @@ Public Class frmVELNEDEXSchemeMaster
     End Sub
 
     Private Sub grVwSchemeMaster_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwSchemeMaster.FocusedRowChanged
+        If Btnclickstate = "A" Or Btnclickstate = "U" Then Exit Sub
         Dim rowIndex = grVwSchemeMaster.GetFocusedDataSourceRowIndex()
         If rowIndex >= 0 Then
             DNFillDisplay.Position = rowIndex
