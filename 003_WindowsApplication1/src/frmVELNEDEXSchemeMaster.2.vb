@@ -13,7 +13,7 @@ Public Class frmVELNEDEXSchemeMaster
     Private moLdcommFunc As New LDcommonFunctions
     ''' <summary>
     ''' Mode flag. I = insert, U = update, D = delete, R = refresh, X = after a Save prompt answered
-    ''' Cancel, and empty before any action. It is sent to the procedure as iuact and gates
+    ''' Cancel, and empty before any action and after a save. It is sent to the procedure as iuact and gates
     ''' the Leave checks, grid clicks and key navigation.
     ''' </summary>
     Private mCucat As String
@@ -149,7 +149,7 @@ Public Class frmVELNEDEXSchemeMaster
 
             If Not lcErrStr.Trim.Substring(0, 2) = "99" Then
                 XtraMessageBox.Show(lcErrStr.Substring(3).Trim, "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
-
+                Exit Sub
             End If
             If Not lcdatareader.HasRows Then
                 lcdatareader.Close()
@@ -407,6 +407,7 @@ Public Class frmVELNEDEXSchemeMaster
             moLDToolBar.LD_EnableDisableToolBar(Me.brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = ""
         ElseIf lcvalue = vbNo Then
 
             moLdcommFunc.LD_EnableChange(Me, True)
