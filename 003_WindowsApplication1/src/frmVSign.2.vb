@@ -43,7 +43,9 @@ Public Class frmVSign
     ''' </summary>
     Public Function loadimage(ByVal str As String, ByVal dtnew As DataTable, ByVal innertabname As String)
         Dim im As Image = System.Drawing.Image.FromFile(str)
+        Dim oldIm As Image = PictureEdit1.Image
         PictureEdit1.Image = im
+        If oldIm IsNot Nothing AndAlso oldIm IsNot im Then oldIm.Dispose()
         fileinfo = str
         dt = dtnew.Copy()
         tabname = innertabname
@@ -51,14 +53,18 @@ Public Class frmVSign
 
     Public Function loadoldimage(ByVal str As String, ByVal dtnew As DataTable)
         Dim im As Image = System.Drawing.Image.FromFile(str)
+        Dim oldIm As Image = PictureEdit1.Image
         PictureEdit1.Image = im
+        If oldIm IsNot Nothing AndAlso oldIm IsNot im Then oldIm.Dispose()
         fileinfo = str
         dt = dtnew.Copy()
     End Function
 
     Public Function loadimagefromfile(ByVal lcfilepath As String)
         Dim im As Image = System.Drawing.Image.FromFile(lcfilepath)
+        Dim oldIm As Image = PictureEdit1.Image
         PictureEdit1.Image = im
+        If oldIm IsNot Nothing AndAlso oldIm IsNot im Then oldIm.Dispose()
     End Function
     Public Function ShowscannedBosign(ByVal lnclnumber As Integer, ByVal lcOption As String, Optional ByVal bool As Boolean = False)
         Dim lcStr As String = String.Empty
