@@ -231,14 +231,12 @@ Public Class frmVSign
         ' With boolsignature set, the image is left undisposed. Otherwise it is disposed and
         ' cleared.
         If boolsignature = True Then
-            Me.Close()
         Else
             If PictureEdit1.Image Is Nothing Then
             Else
                 Me.PictureEdit1.Image.Dispose()
                 Me.PictureEdit1.Image = Nothing
             End If
-            Me.Close()
         End If
     End Sub
 
