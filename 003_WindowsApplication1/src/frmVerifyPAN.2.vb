@@ -11,10 +11,10 @@ Public Class frmVerifyPAN
 
     Private Sub frmVerifyPAN_Leave(sender As Object, e As System.EventArgs) Handles Me.Leave
         ' An empty form name means SetParam must already have supplied moControl, whose Enabled
-        ' and SetFocus are late-bound calls.
+        ' and Focus are late-bound calls.
         If mcFormname = "" Then
             If moControl.Enabled = True Then
-                moControl.SetFocus()
+                moControl.Focus()
             Else
 
             End If
