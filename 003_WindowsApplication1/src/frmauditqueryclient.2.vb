@@ -329,7 +329,7 @@ Public Class frmauditqueryclient
                         lcdesc = ""
                         lccode2 = ""
                         Dim lcquery1 As String = ""
-                        For j = 0 To ltnewtable.Rows.Count - 1
+                        For j = 0 To If(ltnewtable Is Nothing, -1, ltnewtable.Rows.Count - 1)
                             For i = 0 To ltnewtable.Columns.Count - 1
                                 If ltnewtable.Columns(i).Caption = "OLDVALUE" Or ltnewtable.Columns(i).Caption = "NEWVALUE" Then
                                     lccode1 = ""
