@@ -12,6 +12,7 @@ Public Class frmViewReport
     End Sub
 
     Private Sub frmViewReport_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z AndAlso (e.Modifiers <> Keys.None OrElse Me.ColorPickEdit1.ContainsFocus) Then Exit Sub
         ' F1 to F12 open report rows 0 to 11, and A to F open rows 12 to 17. Each reads hidden
         ' column 0, so CASEINDX must stay first in the report SELECT.
         If e.KeyCode = Keys.F1 Then
@@ -157,7 +158,9 @@ Public Class frmViewReport
 
     Private Sub grvwReport_DoubleClick(sender As Object, e As EventArgs) Handles grvwReport.DoubleClick
         Try
-            ' Reads hidden column 0 of the focused row, not of the row under the pointer.
+            ' Acts only on a row cell under the pointer, then reads hidden column 0 of the focused row.
+            Dim hi = grvwReport.CalcHitInfo(grvwReport.GridControl.PointToClient(Control.MousePosition))
+            If hi.HitTest <> DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.RowCell Then Return
             vintCaseIndex = CType(grvwReport.GetRowCellValue(grvwReport.FocusedRowHandle, grvwReport.Columns(0)), Integer)
             Dim frm As New frmcomrpt
             frm.MdiParent = MdiMain
