@@ -310,15 +310,16 @@ Public Class OtherMastersTests
     <InlineData("mnuPortfolioMaster", "frmPortfolioMaster", "ctxtPortfolioCode", "ctxtPortfolioDesc", "select cportfoliodesc from tblclportfoliomast where cportfoliocode = 'MID'")>
     <InlineData("mnureason", "frmRejReasonMaster", "ntxtReasonCode", "ctxtReasonDescription", "select creason from tblreason where nreasoncode = 43", "43")>
     <InlineData("mnuRiskReasonMaster", "frmRiskReasonMaster", "ctxtRiskCode", "ctxtRiskDesc", "select criskreasondesc from tblclriskreasonmast where criskreasoncode = 'MID'")>
-    Public Sub SaveAnsweredNoThenYesAddsTheRecord(item As String, screenName As String, codeBox As String, descBox As String, stored As String, Optional code As String = "MID")
+    <InlineData("mnujrgschmmaster", "frmVELNEDEXSchemeMaster", "ctxtSchemeCode", "ntxtSchemeCharges", "select nschemecharges from tblvelnedexscheme where cscheme = 'MID'", "MID", "75")>
+    Public Sub SaveAnsweredNoThenYesAddsTheRecord(item As String, screenName As String, codeBox As String, descBox As String, stored As String, Optional code As String = "MID", Optional text As String = "Medium")
         Dim opened = Me.Opened(item, screenName)
         Try
             Click(opened.Screen, "Add")
             Type(opened.Screen, codeBox, code)
-            Type(opened.Screen, descBox, "Medium")
+            Type(opened.Screen, descBox, text)
             Assert.Equal({"Do You Want To Save"}, Click(opened.Screen, "Save", answer:=DialogResult.No))
             Assert.Equal(2, Click(opened.Screen, "Save").Count)
-            Assert.Equal("Medium", CStr(Rows(stored).Rows(0)(0)))
+            Assert.Equal(text, CStr(Rows(stored).Rows(0)(0)))
         Finally
             Leave(opened)
         End Try

@@ -512,6 +512,10 @@ Public Class ReportsTests
             Assert.Equal("VIKRAM DESAI", audit.GetRowCellValue(0, "NEWVALUE"))
             Dim exported = ShownRows(Sub() Run(screen, "cmdExcel_Click", screen, EventArgs.Empty))
             Assert.Contains(exported, Function(l) l.Contains("VIKRAM DESSAI") AndAlso l.Contains("CCMADMIN"))
+            ' Refresh on a code that no client has keeps none of the previous client's fields.
+            CType(Member(screen, "ctxtClientCode"), DevExpress.XtraEditors.TextEdit).Text = "NOSUCH"
+            LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty))
+            Assert.Equal(0, CType(Member(screen, "grvwFieldList"), DevExpress.XtraGrid.Views.Grid.GridView).RowCount)
         End Using
     End Sub
 
