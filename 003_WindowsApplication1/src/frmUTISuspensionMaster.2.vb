@@ -47,8 +47,8 @@ Public Class frmUTISuspensionMaster
     End Sub
 
     Private Sub frmUTISuspensionMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(Keys.Escape) Then
-            If mCucat <> "I" And mCucat <> "U" Then mCucat = "R"
+        If e.KeyChar = Chr(Keys.Escape) And mCucat <> "I" And mCucat <> "U" Then
+            mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -93,6 +93,7 @@ Public Class frmUTISuspensionMaster
             Next
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             Dim LnNo As Integer
             ' The digits after the first ":line" go into LnNo. LnNo stays 0 when
             ' the trace has no line information.
@@ -242,7 +243,7 @@ Public Class frmUTISuspensionMaster
     End Sub
 
     Private Sub frmUTISuspensionMaster_frmBrowse() Handles Me.frmBrowse
-        Dim FrmFind As New FrmCommonBrowse
+        Using FrmFind As New FrmCommonBrowse
         Dim pcBrowQuery As String = ""
         pcBrowQuery += " Select Trim(tblutisuspension.csuspensioncode) as ""Suspension Code"" ,Trim(tblutisuspension.creason) as ""Reason"", "
         pcBrowQuery += " Trim(tblutisuspension.cactive) as ""Active""  from tblutisuspension "
@@ -262,6 +263,7 @@ Public Class frmUTISuspensionMaster
         ' position points at the same row in the navigator and the grid.
         DNFillDisplay.Position = FrmFind.pnNetPosition
         grVwSuspensionMaster.FocusedRowHandle = FrmFind.pnNetPosition
+        End Using
     End Sub
 
     Private Sub frmUTISuspensionMaster_frmDelete() Handles Me.frmDelete
@@ -447,7 +449,7 @@ Public Class frmUTISuspensionMaster
             ' Search only opens when a code is shown, which is never the case when the table is
             ' empty.
             If Not ctxtSuspensionCode.Text.Trim = "" Then
-                Dim frmF As New frmCommonSearch
+                Using frmF As New frmCommonSearch
                 mCucat = "S"
                 Dim lcstr As String
                 lcstr = ""
@@ -474,6 +476,7 @@ Public Class frmUTISuspensionMaster
                     DNFillDisplay.Position = frmF.pnNetPosition
                     grVwSuspensionMaster.FocusedRowHandle = frmF.pnNetPosition
                 End With
+                End Using
             Else
                 XtraMessageBox.Show("Data does not Exists", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
             End If
