@@ -24,10 +24,10 @@ Public Class frmUpdates
         frmMenu.PnlApexMoto.SendToBack()
         Try
             rchtxtUpdate.ReadOnly = True
-            ' The embedded document is written to the startup folder first, overwriting any
+            ' The embedded document is written to the temp folder first, overwriting any
             ' earlier copy, because LoadDocument loads it from that path.
-            My.Computer.FileSystem.WriteAllBytes(Application.StartupPath + "\updates.docx", My.Resources.updates, False)
-            rchtxtUpdate.LoadDocument(Application.StartupPath + "\updates.docx")
+            My.Computer.FileSystem.WriteAllBytes(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "updates.docx"), My.Resources.updates, False)
+            rchtxtUpdate.LoadDocument(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "updates.docx"))
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
