@@ -199,10 +199,12 @@ Partial Public Class frmUploadDocuments
                 reqFTP.ServicePoint.ConnectionLimit = 1
                 Dim response As System.Net.FtpWebResponse = reqFTP.GetResponse()
                 Dim responseStream As IO.Stream = response.GetResponseStream
+                Try
                 If (UCase(lczipPasswordd).IndexOf(".ZIP") > 0) Or (UCase(lczipPasswordd).IndexOf(".PDF") > 0) Then
                     ' FileMode.Create truncates an existing file, so this branch needs no delete
                     ' beforehand.
                     Dim fs1 As New FileStream(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & lczipPasswordd, FileMode.Create, FileAccess.ReadWrite)
+                    Try
 
                     Dim actualRead As Integer = 0
                     ' Reads 2048-byte chunks until Read returns 0. The final write of 0 bytes
@@ -213,7 +215,9 @@ Partial Public Class frmUploadDocuments
                         ' write this chunk into the new file
                         fs1.Write(buffer, 0, actualRead)
                     Loop While actualRead <> 0
+                    Finally
                     fs1.Close()
+                    End Try
                 Else
                     ' Files that are not zip or pdf are shown from the grid's PSCANNEDDOCUMENT
                     ' bytes, and the downloaded stream is not read for them.
@@ -226,32 +230,34 @@ Partial Public Class frmUploadDocuments
                         .Show()
                     End With
                 End If
+                Finally
                 responseStream.Close()
                 response.Close()
+                End Try
             End If
 
             gcDocFileName = lczipPasswordd
             If (UCase(lczipPasswordd).IndexOf(".ZIP") > 0) Or (UCase(lczipPasswordd).IndexOf(".PDF") > 0) Then
 
                 If UCase(lczipPasswordd).IndexOf(".ZIP") > 0 Then
-                    ' The extract folder is the zip name without a lower-case ".zip". It is
+                    ' The extract folder is the zip name without ".zip" in any case. It is
                     ' removed first so files from an earlier extract do not mix with the new ones.
-                    If Directory.Exists(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & lczipPasswordd.Replace(".zip", "")) Then
-                        Directory.Delete(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & lczipPasswordd.Replace(".zip", ""), True)
+                    If Directory.Exists(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & Replace(lczipPasswordd, ".zip", "", 1, -1, CompareMethod.Text)) Then
+                        Directory.Delete(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & Replace(lczipPasswordd, ".zip", "", 1, -1, CompareMethod.Text), True)
                     End If
-                    If Not Directory.Exists(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & lczipPasswordd.Replace(".zip", "")) Then
-                        Directory.CreateDirectory(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & lczipPasswordd.Replace(".zip", ""))
-                        loArchive.UnZipToDirectory(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & lczipPasswordd, gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & lczipPasswordd.Replace(".zip", ""), CCMService.Entity.Archive.OverWrite.TRUE)
+                    If Not Directory.Exists(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & Replace(lczipPasswordd, ".zip", "", 1, -1, CompareMethod.Text)) Then
+                        Directory.CreateDirectory(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & Replace(lczipPasswordd, ".zip", "", 1, -1, CompareMethod.Text))
+                        loArchive.UnZipToDirectory(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & lczipPasswordd, gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & Replace(lczipPasswordd, ".zip", "", 1, -1, CompareMethod.Text), CCMService.Entity.Archive.OverWrite.TRUE)
                     End If
 
-                    Dim di As New IO.DirectoryInfo(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & lczipPasswordd.Replace(".zip", ""))
-                    ' Every extracted file is visited, but lcfilepath keeps only the last one
-                    ' enumerated. If the folder is empty, lcfilepath keeps whatever value the
-                    ' field held before.
+                    Dim di As New IO.DirectoryInfo(gcLocalOutPutFolder + "\DOCUMENT\DOWNLOAD\" & Replace(lczipPasswordd, ".zip", "", 1, -1, CompareMethod.Text))
+                    ' lcfilepath keeps the first PDF enumerated, else the last file. If the
+                    ' folder is empty, lcfilepath keeps whatever value the field held before.
                     Dim aryFi As IO.FileInfo() = di.GetFiles("*.*", SearchOption.AllDirectories)
                     Dim fi As System.IO.FileInfo
                     For Each fi In aryFi
                         lcfilepath = fi.FullName
+                        If UCase(lcfilepath).IndexOf(".PDF") > 0 Then Exit For
                     Next
 
                 Else
@@ -460,7 +466,9 @@ Partial Public Class frmUploadDocuments
             loPcLoadDoc.Controls.Remove(loPdfViewerLoadDoc)
             loPcLoadDoc.Controls.Remove(lopicedit)
             ' Image.FromFile keeps the file locked until the image is disposed.
+            Dim loOldImage As System.Drawing.Image = lopicedit.Image
             lopicedit.Image = System.Drawing.Image.FromFile((btnLoadDoc).Text)
+            If loOldImage IsNot Nothing Then loOldImage.Dispose()
             loPcLoadDoc.Controls.Add(lopicedit)
         End If
     End Sub
