@@ -166,7 +166,7 @@ Partial Public Class frmUploadDocuments
 
     Private Sub ctxtClientCode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtClientCode.KeyDown
 
-        Dim mf1 As New frmCommonSearch
+        Dim mf1 As frmCommonSearch = Nothing
 
         Try
 
@@ -175,6 +175,7 @@ Partial Public Class frmUploadDocuments
                 Select Case 1
                     Case 1
                         Dim SFm1 As New frmCommonSearch
+                        mf1 = SFm1
                         Dim mpsql As String = ""
                         Dim SDelim() As String
 
@@ -219,6 +220,8 @@ Partial Public Class frmUploadDocuments
             End If
         Catch ex As Exception
             ApplicationException(ex, Me)
+        Finally
+            If mf1 IsNot Nothing Then mf1.Dispose()
         End Try
     End Sub
 
