@@ -123,6 +123,8 @@ Partial Public Class frmUploadDocuments
             End If
         Catch ex As Exception
             Catch_Alail_Error_Message_And_Insert_In_Error_Table(ex, Me)
+        Finally
+            pcSearchform.Dispose()
         End Try
 
     End Sub
