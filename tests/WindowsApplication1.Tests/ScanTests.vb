@@ -215,6 +215,10 @@ Public Class ScanTests
                 Field(f, "ctxtClientCode").Text = "SCAN01"
                 Quiet(Picking(Nothing, Sub() handler("ctxtClientCode_Validated", EventArgs.Empty)))
                 Assert.Equal("SUNIL KAMAT", CStr(Field(f, "ctxtClientName").Text).Trim())
+                ' Without C-KYC and before a document is chosen, Load asks for one.
+                Field(f, "chkCKYCDocument").Checked = False
+                Assert.Equal({"Please select a document"}, Picking(Nothing, Sub() handler("btnLoadDoc_ButtonClick", Nothing)))
+                Field(f, "chkCKYCDocument").Checked = True
                 If item = "mnuModifyUploadDocuments" Then
                     Field(f, "ctxtTranNumber").Text = "7"
                     Quiet(Picking(Nothing, Sub() handler("ctxtTranNumber_Validated", EventArgs.Empty)))
