@@ -53,7 +53,6 @@ Public Class frmUserMenuLevel
                     Me.Close()
                 End If
             End If
-            ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Exit, FrmParent.mnuUserMenuSetting)
         Catch ex As Exception
             CCMException(ex, Me)
         End Try
@@ -350,6 +349,7 @@ Public Class frmUserMenuLevel
             End If
             If e.PrevFocusedColumn.FieldName = "MENU_AUTH" Then
                 Dim lnt_CurrentRow As Integer = grvwMenuDetails.FocusedRowHandle
+                If lnt_CurrentRow = 0 Then Exit Sub
                 ' The value comes from the row above the focused one. Example: with row 3 focused,
                 ' row 2's value goes into rows 3 to the end.
                 Dim val As String = grvwMenuDetails.GetRowCellValue((lnt_CurrentRow - 1), "MENU_AUTH").ToString.Trim
@@ -468,6 +468,7 @@ Public Class frmUserMenuLevel
             Cursor.Current = Cursors.Arrow
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Save, FrmParent.mnuUserMenuSetting)
         Catch ex As Exception
+            WaitForm.Instance("FrmParent", Nothing) = False
             CCMException(ex, Me)
         End Try
     End Sub
