@@ -453,9 +453,9 @@ Public Class frmUserMenuLevel
             ' other status only the text before the first "~" is shown, without its two status
             ' characters.
             If Not Result_.Substring(0, 2) = "F0" Then
-                ' The form stays in edit mode, so tree focus changes still skip the lookup until
-                ' txtExit runs.
+                ' The form goes back to query mode, so the enabled Exit button works again.
                 result = XtraMessageBox.Show(str_Result(0).Substring(2), "Confirmation - " + Me.Text, MessageBoxButtons.OK)
+                lds_FormName = FormMode.QUERY
                 cmdSave.Enabled = False
                 cmdEdit.Enabled = True
                 cmdExit.Enabled = True
