@@ -91,7 +91,7 @@ Partial Public Class frmUtiUserMenuRole
             mcUact = ""
             FillDNFillDisplay()
             If mcuserid = "" Then
-                DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
+                If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
             Else
                 DisplayRecords(mcuserid)
             End If
