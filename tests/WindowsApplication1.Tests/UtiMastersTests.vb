@@ -469,6 +469,12 @@ Public Class UtiMastersTests
             ' The first user by id: the seeded companies' users (db/161_companies.sql) come before CCMADMIN.
             Assert.Equal("CCM0001", CStr(Masters.Member(screen, "ctxtUserID").Text))
             Masters.Click(screen, "Add")
+            ' Leaving the group box on a group not yet approved (BROPS, db/172_h52c.sql) keeps the user in it.
+            Dim group = CType(Masters.Member(screen, "leGroup"), DevExpress.XtraEditors.BaseEdit)
+            group.EditValue = "BROPS"
+            Dim leaving As New System.ComponentModel.CancelEventArgs()
+            Dim told = Masters.Doing(Sub() GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(group, {leaving}), DialogResult.OK)
+            Assert.True(leaving.Cancel, String.Join("|", told))
             Masters.Type(screen, "ctxtUserID", "UTIUSR27")
             Masters.Type(screen, "ctxtUserName", "Meera")
             Masters.Type(screen, "ctxtPassword", "Pass1234")
