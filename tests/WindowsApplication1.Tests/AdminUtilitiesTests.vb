@@ -147,6 +147,12 @@ Public Class AdminUtilitiesTests
                 tree.FindNodeByFieldValue("Controlname", "mnuSMSSetting").CheckState = CheckState.Checked
                 saved = AnsweringYes(Sub() CType(Member(level, "cmdSave"), Button).PerformClick())
                 Assert.Contains(saved, Function(s) s.Contains("Menu Rights Saved Successfully"))
+                ' Leaving the first row's Restrict column offers to mark its value to all, with no error.
+                CType(Member(level, "cmdEdit"), Button).PerformClick()
+                Dim grid = CType(Member(level, "grvwMenuDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
+                grid.FocusedRowHandle = 0
+                grid.FocusedColumn = grid.Columns("Restrict(Y/N)")
+                Assert.Equal({"Mark this to all?"}, AnsweringYes(Sub() grid.FocusedColumn = grid.Columns("Operator")))
             Finally
                 For Each f In menu.MdiChildren
                     f.Dispose()
