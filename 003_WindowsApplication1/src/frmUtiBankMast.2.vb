@@ -40,7 +40,6 @@ Public Class frmUtiBankMast
         ' The form sees this key before the focused editor only because KeyPreview is True in the
         ' designer. Escape goes through the same confirm-and-clear path as Refresh.
         If e.KeyChar = ChrW(Keys.Escape) Then
-            mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -367,10 +366,9 @@ Public Class frmUtiBankMast
             DNFillDisplay.Enabled = True
         ElseIf nAns = vbNo Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' This must run before mCucat becomes "X". The code box is re-enabled only when the
-            ' form was adding a record, never while editing one.
+            ' mCucat keeps its mode so the next save sends it again. The code box is re-enabled only
+            ' when the form was adding a record, never while editing one.
             ntxtBankCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf nAns = vbCancel Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
