@@ -372,6 +372,7 @@ Public Class frmUtiCityMast
       moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
       moLdcommFunc.LD_EnableChange(Me, False)
       DNFillDisplay.Enabled = True
+      mCucat = "X"
 
     ElseIf lnResponse = Windows.Forms.DialogResult.No Then
       moLdcommFunc.LD_EnableChange(Me, True)
