@@ -203,10 +203,14 @@ Public Class frmUtiCityMast
         .ShowDialog(Me)
       End With
     End With
-    If loCommonBrowse.pcBrowRetString = String.Empty Then Exit Sub
+    If loCommonBrowse.pcBrowRetString = String.Empty Then
+      loCommonBrowse.Dispose()
+      Exit Sub
+    End If
     DisplayRecords(loCommonBrowse.pcBrowRetString)
     DNFillDisplay.Position = loCommonBrowse.pnNetPosition
     grVwUTICityMaster.FocusedRowHandle = loCommonBrowse.pnNetPosition
+    loCommonBrowse.Dispose()
   End Sub
   Private Sub frmUtiCityMast_frmDelete() Handles Me.frmDelete
     Dim lcErrStr As String
@@ -441,6 +445,7 @@ Public Class frmUtiCityMast
       DNFillDisplay.Position = loSearch.pnNetPosition
       grVwUTICityMaster.FocusedRowHandle = loSearch.pnNetPosition
     End If
+    loSearch.Dispose()
   End Sub
   Private Sub DNFillDisplay_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.NavigatorButtonClickEventArgs) Handles DNFillDisplay.ButtonClick
     Try
