@@ -444,6 +444,7 @@ Partial Public Class frmUtiCountryMast : Implements IMenuDetails
                 clstoolbar.LD_EnableDisableToolBar(Me.brMainMenu, "Save")
                 clsCommon.LD_EnableChange(Me, False)
                 Me.DNFillDisplay.Enabled = True
+                mcOption = "View"
             End If
         ElseIf intyesno = vbNo Then
             clsCommon.LD_EnableChange(Me, True)
