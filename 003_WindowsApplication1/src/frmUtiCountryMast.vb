@@ -564,9 +564,9 @@ Partial Public Class frmUtiCountryMast : Implements IMenuDetails
                 ObjFrmAddBulkMasters.mcoption = "countrymaster"
                 Dim result1 As DialogResult = ObjFrmAddBulkMasters.ShowDialog(Me)
                 If ObjFrmAddBulkMasters.pcutimastername <> "" Then
-                    ' sender is late-bound, so the chosen value goes into whichever of the two
-                    ' editors raised F2.
-                    sender.Text = ObjFrmAddBulkMasters.pcutimastername
+                    ' The chosen name goes into the name editor, whichever of the two editors
+                    ' raised F2.
+                    ctxtCountryName.Text = ObjFrmAddBulkMasters.pcutimastername
                 End If
                 ' The bulk form may add entries, so the list and the grid are reloaded.
                 Call FillGrid()
