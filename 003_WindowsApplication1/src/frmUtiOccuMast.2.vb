@@ -598,6 +598,9 @@ Public Class frmUtiOccuMast
     End Function
 
     Private Sub grVwUTIOccuMaster_FocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwUTIOccuMaster.FocusedRowChanged
+        If mCucat = "I" Or mCucat = "U" Then
+            Exit Sub
+        End If
         ' This keeps the navigator and the fields in step with the grid.
         ' GetFocusedDataSourceRowIndex gives the index in the table, not the row handle, so it
         ' stays correct after sorting.
