@@ -401,6 +401,7 @@ Public Class frmUtiOccuMast
                                 tb.LD_EnableDisableToolBar(brMainMenu, "Save")
                                 objCmnFunctions.LD_EnableChange(Me, False)
                                 Me.DNFillDisplay.Enabled = True
+                                pcOption = "View"
                             End If
                         End If
                     End If
