@@ -243,6 +243,7 @@ Public Class frmUtiStateMast
             .pcBrowseInputString = "nStateCode"
             .ShowDialog(Me)
             If .pcBrowRetString = String.Empty Then
+                .Dispose()
                 Exit Sub
             End If
             Call DisplayRecords(BrowseFormObject.pcBrowRetString)
@@ -251,6 +252,7 @@ Public Class frmUtiStateMast
             ' agree only while the grid shows the rows in the table's own order.
             grVwUTIStateMaster.FocusedRowHandle = CType(.pnNetPosition, Integer)
         End With
+        BrowseFormObject.Dispose()
 
     End Sub
 
@@ -550,6 +552,7 @@ Public Class frmUtiStateMast
             DNFillDisplay.Position = frmSearchForm.pnNetPosition
             grVwUTIStateMaster.FocusedRowHandle = CType(frmSearchForm.pnNetPosition, Integer)
         End If
+        frmSearchForm.Dispose()
     End Sub
 
     'Used to move the record according to choice of user from datanavigator
@@ -610,6 +613,7 @@ Public Class frmUtiStateMast
                 If objaddbulk.pcutimastername <> "" Then
                     CType(sender, Object).Text = objaddbulk.pcutimastername
                 End If
+                objaddbulk.Dispose()
                 FillDNFillDisplay()
                 FillGrid()
             End If
