@@ -651,7 +651,7 @@ Public Class frmUtiTaxStMast
         End If
     End Sub
 
-    Private Sub ctxtPersonalCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtPersonalCode.KeyDown
+    Private Sub ctxtPersonalCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtPersonalCode.KeyDown, ntxtStatusCode.KeyDown, ctxtStatusName.KeyDown
         Try
             If e.KeyCode = Keys.F1 Then
                 Select Case sender.name
