@@ -402,6 +402,9 @@ Public Class frmUtiTaxStMast
             If dtUTITaxMaster.Rows.Count <> 0 Then
                 DNFillDisplay.Enabled = True
                 MoveCorResponds(dtUTITaxMaster.Rows(0).Item(0).ToString)
+                fillUTITaxMaster()
+            Else
+                grConUTITaxMaster.DataSource = Nothing
             End If
         End If
     End Sub
