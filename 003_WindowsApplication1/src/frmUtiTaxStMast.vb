@@ -753,8 +753,8 @@ Public Class frmUtiTaxStMast
     End Sub
 
     ''' <summary>
-    ''' Returns True when no row has this code. When a row does have it, it shows the duplicate
-    ''' message, refocuses the code editor and returns False.
+    ''' Returns True when no row has this code. When a row does have it, or the lookup fails, it
+    ''' shows the message, refocuses the code editor and returns False.
     ''' </summary>
     Public Function TaxStatusCodeExist(ByVal nTaxStatusCode As Integer) As Boolean
         Dim dtTaxStatusCode As DataTable
@@ -776,6 +776,11 @@ Public Class frmUtiTaxStMast
         End If
 
         dtTaxStatusCode = M_CommonFunctions.fnGet_Data(lcquery, M_Consig_WWConnStr, M_Connection_Type, gblnEncrypt(0), lcerrmsg, gscSqlEncrypt)
+        If lcerrmsg.Trim.Substring(0, 2) <> msSUCCESS Then
+            Dim lcmsgButton As DialogResult = XtraMessageBox.Show(lcerrmsg.Substring(2).Trim(), gmsgCaption & Me.Text, MessageBoxButtons.OK)
+            ntxtStatusCode.Focus()
+            Return False
+        End If
         If dtTaxStatusCode.Rows.Count > 0 Then
             Dim lcmsgButton As DialogResult = XtraMessageBox.Show(ClsMessages.CommonMessages.Sameextcode, gmsgCaption & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             ntxtStatusCode.Focus()
