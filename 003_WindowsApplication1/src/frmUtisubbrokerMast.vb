@@ -476,10 +476,9 @@ Public Class frmUtisubbrokerMast
         ElseIf nChoice = 7 Then
             ldCmF.LD_EnableChange(Me, True)
 
-            ' This reads pcMode before the next line overwrites it. The code field stays editable
-            ' only if a new record was being added.
+            ' pcMode keeps its mode so the entry can continue. The code field stays editable only
+            ' if a new record was being added.
             Me.ntxtSubBrokerCode.Enabled = IIf(pcMode = AT(135876), True, False)
-            pcMode = AT(1142767)
 
         ElseIf nChoice = 2 Then
             pcMode = AT(1142767)
