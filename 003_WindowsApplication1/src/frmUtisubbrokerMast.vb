@@ -404,7 +404,9 @@ Public Class frmUtisubbrokerMast
             If tbLabel.Rows.Count > 0 Then
                 Me.DNFillDisplay.Enabled = True
                 FillDisplay(tbLabel.Rows(0).Item(0).ToString())
-
+                FillGrid()
+            Else
+                Me.grConUTISubBroker.DataSource = Nothing
             End If
         End If
 
