@@ -94,6 +94,35 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A UTI master's new record stays open when the user answers No to Escape's clear prompt and goes back to editing
+    ''' from the save prompt (No; the occupation master's Cancel); saving it again adds it.
+    ''' </summary>
+    <Theory>
+    <InlineData("mnuuticitymast", "frmUtiCityMast", "ntxtUTICityCode", "ctxtUTICityName", "tbluticitymast", "ncitycode", "BANGALORE", DialogResult.No)>
+    <InlineData("mnuuticountrymaster", "frmUtiCountryMast", "ntxtCountryCode", "ctxtCountryName", "tbluticountrymast", "ncountrycode", "SINGAPORE", DialogResult.No)>
+    <InlineData("mnuutioccupation", "frmUtiOccuMast", "ntxtOccupationCode", "ctxtOccupationName", "tblutioccupationmast", "noccupationcode", "STUDENT", DialogResult.Cancel)>
+    <InlineData("mnuutistatemaster", "frmUtiStateMast", "ntxtStateCode", "ctxtStateName", "tblutistatemast", "nstatecode", "MAHARASHTRA", DialogResult.No)>
+    <InlineData("mnuutitaxsubstatus", "frmUtiTaxStMast", "ntxtStatusCode", "ctxtStatusName", "tblutitaxstatusmast", "ntaxstatuscode", "INDIVIDUAL", DialogResult.No)>
+    Public Sub MasterSavesANewRecordAfterNoAtEscapeAndAtTheSavePrompt(item As String, screenName As String, codeBox As String, nameBox As String, table As String,
+                                                                      codeColumn As String, name As String, back As DialogResult)
+        Dim opened = Masters.Opened(item, screenName)
+        Dim screen = opened.Screen
+        Try
+            Masters.Click(screen, "Add")
+            Masters.Type(screen, codeBox, "13")
+            Masters.Type(screen, nameBox, name)
+            Assert.Equal({"Clear Form Details"}, Masters.Doing(Sub() GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(screen, {New KeyPressEventArgs(ChrW(27))}), DialogResult.No))
+            Assert.Equal({"Do You Want To Save"}, Masters.Click(screen, "Save", back))
+            Dim saved = Masters.Click(screen, "Save")
+            Assert.True(saved.Count = 2 AndAlso saved(1).Contains("Saved"), String.Join("|", saved))
+            Assert.Equal(1, Masters.Rows($"select 1 from {table} where {codeColumn} = 13").Rows.Count)
+        Finally
+            Masters.Leave(opened)
+            Execute($"delete from {table} where {codeColumn} = 13")
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the UTI state master adds, finds and deletes a state through the service's host.</summary>
     <Fact>
     Public Sub BranchLoginSavesFindsAndDeletesThroughTheService()
