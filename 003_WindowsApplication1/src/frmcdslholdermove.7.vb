@@ -32,7 +32,10 @@ Partial Class frmcdslholdermove
             ' second-holder controls before those controls are overwritten from the third holder
             ' further down. In the reverse order the first slot would receive the third holder's
             ' data.
-            If loUsrCDSLDetails.ctxtcdslthfirstname.Text.Trim <> "" And loUsrCDSLDetails.ctxtcdslshfirstname.Text.Trim <> "" And chkdeletefhholder.Checked = True Then
+            ' A ticked third holder is not moved up. With the second holder ticked too, the check
+            ' runs once more on the shifted slots, as in KRADetailsMove.
+            For liPass As Integer = 1 To If(chkdeleteshholder.Checked = True, 2, 1)
+            If loUsrCDSLDetails.ctxtcdslthfirstname.Text.Trim <> "" And loUsrCDSLDetails.ctxtcdslshfirstname.Text.Trim <> "" And chkdeletefhholder.Checked = True And chkdeletethholder.Checked = False Then
                 'This logic applies to sfh and if user wants to swap the FH and SH holder
                 'Facility Holder
                 lsFHTitle = loUsrCDSLDetails.ctxtcdslshtitle.Text
@@ -193,10 +196,11 @@ Partial Class frmcdslholdermove
                 loUsrCDSLDetails.ctxtcdslthmoboleno.Text = ""
                 loUsrCDSLDetails.ctxtcdslthemailid.Text = ""
                 loUsrCDSLDetails.ctxtcdslthReasoncode.Text = ""
-            ElseIf loUsrCDSLDetails.ctxtcdslthfirstname.Text.Trim = "" And loUsrCDSLDetails.ctxtcdslshfirstname.Text.Trim <> "" And chkdeletefhholder.Checked = True Then
+            ElseIf (loUsrCDSLDetails.ctxtcdslthfirstname.Text.Trim = "" Or chkdeletethholder.Checked = True) And loUsrCDSLDetails.ctxtcdslshfirstname.Text.Trim <> "" And chkdeletefhholder.Checked = True Then
                 'Facility Holder
                 lsFHTitle = loUsrCDSLDetails.ctxtcdslshtitle.Text
-                ' Here only a second holder is present besides the first. It is promoted, and its
+                ' Here only a second holder is present besides the first, or the third is ticked
+                ' too (the third step below then clears it). The second holder is promoted, and its
                 ' slot is emptied with nothing moving up into it. When only the third slot is
                 ' filled and the second is blank, neither branch matches and the first holder
                 ' stays in place.
@@ -308,6 +312,7 @@ Partial Class frmcdslholdermove
                 loUsrCDSLDetails.ctxtcdslshReasoncode.Text = ""
                 loUsrCDSLDetails.ctxtcdslshemailid.Text = ""
             End If
+            Next
             ' This second step sees the slots as the first step left them. After a three-holder
             ' promotion the third slot is already blank, so this branch cannot match. The ticks
             ' are tested through CheckState rather than Checked.
