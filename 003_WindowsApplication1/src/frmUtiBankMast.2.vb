@@ -291,6 +291,9 @@ Public Class frmUtiBankMast
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
+                FillGrid()
+            Else
+                grConUTIBankMaster.DataSource = Nothing
             End If
         End If
     End Sub
@@ -364,6 +367,7 @@ Public Class frmUtiBankMast
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = "X"
         ElseIf nAns = vbNo Then
             moLdcommFunc.LD_EnableChange(Me, True)
             ' mCucat keeps its mode so the next save sends it again. The code box is re-enabled only
