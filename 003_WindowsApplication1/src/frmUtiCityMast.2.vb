@@ -314,6 +314,9 @@ Public Class frmUtiCityMast
     If moDataTable.Rows.Count > 0 Then
       DNFillDisplay.Enabled = True
       DisplayRecords(moDataTable.Rows(0)(0).ToString())
+      FillGrid()
+    Else
+      grConUTICityMaster.DataSource = Nothing
     End If
   End Sub
   Private Sub frmUtiCityMast_frmSave() Handles Me.frmSave

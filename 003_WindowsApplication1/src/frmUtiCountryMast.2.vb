@@ -345,6 +345,9 @@ Public Class frmUtiCountryMast
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
+                FillGrid()
+            Else
+                grConUTICountryMaster.DataSource = Nothing
             End If
         End If
     End Sub

@@ -363,6 +363,9 @@ Public Class frmUtiOccuMast
             If moDataTable.Rows.Count > 0 Then
                 Me.DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0)(0).ToString)
+                FillGrid()
+            Else
+                grConUTIOccuMaster.DataSource = Nothing
             End If
         End If
     End Sub

@@ -372,6 +372,9 @@ Public Class frmUtiStateMast
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows.Item(0).Item(0).ToString)
+                FillGrid()
+            Else
+                grConUTIStateMaster.DataSource = Nothing
             End If
         End If
     End Sub
