@@ -73,7 +73,7 @@ Partial Public Class FrmClientMaster_New
 
             IPANCheck.SetParam(lcfieldname, "NSDLCDSL")
 
-            IPANCheck.Show()
+            IPANCheck.ShowDialog()
             If lcfieldname = "CDSL_User_Difined_Data_5" Then
                 ' The holders' codes are joined in first, second, third order. All three field
                 ' names give the same result.
