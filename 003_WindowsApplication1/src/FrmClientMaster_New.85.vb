@@ -141,10 +141,11 @@ Partial Public Class FrmClientMaster_New
 			loCmnBrw.pcBrowQuery = pcQry
 			loCmnBrw.mbmultivalue = True
 			Dim btn As DialogResult
+			loCmnBrw.StartPosition = FormStartPosition.Manual
+			loCmnBrw.Location = New Point(100, 200)
 			btn = loCmnBrw.ShowDialog(Me)
 
 
-			loCmnBrw.Location = New Point(100, 200)
 			Dim pcvalues() As String
 			pcvalues = Split(loCmnBrw.pcBrowRetString, (StringTable.GetString(4386)))
 

@@ -310,9 +310,10 @@ Partial Public Class FrmLdBeneficiaryMaster
                 .pcBrowFormCap = "Browse: Beneficiary Master"
                 .mbmultivalue = True
                 .pcBrowQuery = lcQuery
-                .ShowDialog(Me)
                 .Width = "450"
+                .StartPosition = FormStartPosition.Manual
                 .Location = New Point(100, 200)
+                .ShowDialog(Me)
             End With
 
             ' The return string is split in column order: index 0 is the firm number and index 1

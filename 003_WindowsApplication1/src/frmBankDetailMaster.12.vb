@@ -77,8 +77,9 @@ Partial Public Class frmBankDetailMaster
             _BrowForm.pcBrowQuery = strQuer
             _BrowForm.mbmultivalue = True
             Dim rest As DialogResult
-            rest = _BrowForm.ShowDialog(Me)
+            _BrowForm.StartPosition = FormStartPosition.Manual
             _BrowForm.Location = New Point(100, 200)
+            rest = _BrowForm.ShowDialog(Me)
             Dim bnkArr As String() = Split(_BrowForm.pcBrowRetString, "|")
 
 

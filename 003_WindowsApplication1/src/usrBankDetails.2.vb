@@ -171,8 +171,9 @@ Public Class usrBankDetails
             loBrowse.pcBrowQuery = lcQR
             loBrowse.mbmultivalue = 1
 
-            loBrowse.ShowDialog(Me)
+            loBrowse.StartPosition = FormStartPosition.Manual
             loBrowse.Location = New Point(100, 200)
+            loBrowse.ShowDialog(Me)
             lcStrRet = Split(loBrowse.pcBrowRetString, ",")
             ' An empty return leaves the MICR cell as it was. Otherwise the whole returned string,
             ' trimmed, is stored.
