@@ -91,7 +91,7 @@ Partial Public Class FrmClientMaster_New
                         .Columns(4).Caption = mdlConstants.cckstrMultiplIRefsubstatuscode : .Columns(4).Width = 18 : .Columns(4).FieldName = mdlConstants.ccmultirefsubstatuscod : .Columns(4).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(4).ColumnEdit = loUsrCDSLDetails.Repolecdslsubstatus1
                         .Columns(5).Caption = mdlConstants.cckstrSerialNo : .Columns(5).Width = 5 : .Columns(5).FieldName = mdlConstants.ccmultirefsubstatuscod : .Columns(5).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(5).Visible = False
                         .Columns(6).Caption = mdlConstants.cckstrMultiplIRefdate1 : .Columns(6).Width = 5 : .Columns(6).FieldName = mdlConstants.ccmultirefsubdatecode : .Columns(6).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(6).Visible = False
-                        .HorzScrollVisibility = True
+                        .HorzScrollVisibility = DevExpress.XtraGrid.Views.Base.ScrollVisibility.Always
                         ' Same rule as the dividend grid: an empty grid only gets the message
                         ' named by this view string.
                         If .RowCount = 0 Then
