@@ -388,11 +388,9 @@ Public Class frmUtiTaxStMast
             ' empty name.
             If (ctxtStatusName.Text.Trim <> Nothing) Then
                 If IsNumeric(ctxtStatusName.Text.Trim().Substring(0, 1)) = True Then
-                    If IsNumeric(ctxtStatusName.Text.Trim.Substring(0, 1)) = True Then
-                        XtraMessageBox.Show("Master Name Cannot Start with Number", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        ctxtStatusName.Focus()
-                        Exit Sub
-                    End If
+                    XtraMessageBox.Show("Master Name Cannot Start with Number", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ctxtStatusName.Focus()
+                    Exit Sub
                 End If
             End If
 
@@ -607,11 +605,9 @@ Public Class frmUtiTaxStMast
                 ctxtStatusName.Focus()
             Else
                 If (IsNumeric(ctxtStatusName.Text.Trim().Substring(0, 1)) = True) Then
-                    If IsNumeric(ctxtStatusName.Text.Trim.Substring(0, 1)) = True Then
-                        XtraMessageBox.Show("Master Name Cannot Start with Number", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        ctxtStatusName.Focus()
-                        Exit Sub
-                    End If
+                    XtraMessageBox.Show("Master Name Cannot Start with Number", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ctxtStatusName.Focus()
+                    Exit Sub
                 Else
                     If Code_NoJunk(ctxtStatusName.Text) = True Then
                         XtraMessageBox.Show("Master Name Cannot Contains Junk Characters", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
