@@ -504,8 +504,7 @@ Partial Public Class frmUtisubbrokerMast
         ElseIf MessageBuilder = vbNo Then
             moLdcommFunc.LD_EnableChange(Me, True)
             ' IIf reads mCucat, which keeps its I or U value so the entry can continue. The code
-            ' field is editable again only for an
-            ' insert.
+            ' field is editable again only for an insert.
             ntxtSubBrokerCode.Enabled = IIf(mCucat = "I", True, False)
         ElseIf MessageBuilder = vbCancel Then
             mCucat = "X"
