@@ -42,20 +42,14 @@ Public Class frmVSign
     ''' table do not affect stepping.
     ''' </summary>
     Public Function loadimage(ByVal str As String, ByVal dtnew As DataTable, ByVal innertabname As String)
-        Dim im As Image = System.Drawing.Image.FromFile(str)
-        Dim oldIm As Image = PictureEdit1.Image
-        PictureEdit1.Image = im
-        If oldIm IsNot Nothing AndAlso oldIm IsNot im Then oldIm.Dispose()
+        loadimagefromfile(str)
         fileinfo = str
         dt = dtnew.Copy()
         tabname = innertabname
     End Function
 
     Public Function loadoldimage(ByVal str As String, ByVal dtnew As DataTable)
-        Dim im As Image = System.Drawing.Image.FromFile(str)
-        Dim oldIm As Image = PictureEdit1.Image
-        PictureEdit1.Image = im
-        If oldIm IsNot Nothing AndAlso oldIm IsNot im Then oldIm.Dispose()
+        loadimagefromfile(str)
         fileinfo = str
         dt = dtnew.Copy()
     End Function
@@ -64,7 +58,7 @@ Public Class frmVSign
         Dim im As Image = System.Drawing.Image.FromFile(lcfilepath)
         Dim oldIm As Image = PictureEdit1.Image
         PictureEdit1.Image = im
-        If oldIm IsNot Nothing AndAlso oldIm IsNot im Then oldIm.Dispose()
+        If oldIm IsNot Nothing Then oldIm.Dispose()
     End Function
     Public Function ShowscannedBosign(ByVal lnclnumber As Integer, ByVal lcOption As String, Optional ByVal bool As Boolean = False)
         Dim lcStr As String = String.Empty
