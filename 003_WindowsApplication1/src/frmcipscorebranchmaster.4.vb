@@ -127,9 +127,9 @@ Partial Public Class frmcipscorebranchmaster
                     lGridPosition = 0
                 Case "Last"
                     lGridPosition = mDataTable.Rows.Count - 1
-                Case "NextPage"
+                Case "NextPage", "Next"
                     lGridPosition = lGridPosition + 1
-                Case "PrevPage"
+                Case "PrevPage", "Prev"
                     lGridPosition = lGridPosition - 1
             End Select
             ' If the target is out of range, including when the table is empty, nothing is shown
@@ -156,7 +156,7 @@ Partial Public Class frmcipscorebranchmaster
     Private Sub GrConMain_Click(sender As Object, e As EventArgs) Handles GrConMain.Click
         Dim mFocus As Integer = GrVwMain.GetFocusedDataSourceRowIndex()
 
-        If mFocus > 0 Then
+        If mFocus >= 0 Then
             DNFillDisplay.Position = GrVwMain.GetFocusedDataSourceRowIndex()
             displaydata(mDataTable.Rows(mFocus).Item(0).ToString, mDataTable.Rows(mFocus).Item(1).ToString)
         End If
