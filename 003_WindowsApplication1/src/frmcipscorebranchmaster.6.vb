@@ -33,7 +33,7 @@ Public Class frmcipscorebranchmaster
         End If
     End Sub
     Private Sub frmcipscorebranchmaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = (ChrW(Keys.Escape)) Then
+        If e.KeyChar = (ChrW(Keys.Escape)) And mCucat <> "I" And mCucat <> "U" Then
             mCucat = "R"
             RaiseEvent frmRefresh()
         End If
@@ -439,6 +439,7 @@ Public Class frmcipscorebranchmaster
             Else
                 ' On success the reply text after its two-character code is shown as the message.
                 DevExpress.XtraEditors.XtraMessageBox.Show(lcReturnMsg.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
+                mCucat = ""
                 FillDNFillDisplay()
                 FillGrid()
                 moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
@@ -447,7 +448,6 @@ Public Class frmcipscorebranchmaster
             End If
         ElseIf lcResult = vbCancel Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            mCucat = "X"
         ElseIf lcResult = vbNo Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
@@ -515,7 +515,7 @@ Public Class frmcipscorebranchmaster
     Private Sub GrConMain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrConMain.Click
         Dim lnPos As Integer
         lnPos = GrVwMain.GetFocusedDataSourceRowIndex
-        If lnPos > 0 Then
+        If lnPos > 0 And mCucat <> "I" And mCucat <> "U" Then
             Me.DNFillDisplay.Position = GrVwMain.GetFocusedDataSourceRowIndex
             DisplayRecords(moDataTable.Rows(lnPos).Item(0).ToString, moDataTable.Rows(lnPos).Item(1).ToString)
         End If
@@ -525,7 +525,7 @@ Public Class frmcipscorebranchmaster
         lnPos = GrVwMain.GetFocusedDataSourceRowIndex
         ' The index is negative when no data row has focus, for example on the auto filter row
         ' that the designer turns on.
-        If lnPos >= 0 Then
+        If lnPos >= 0 And mCucat <> "I" And mCucat <> "U" Then
             Me.DNFillDisplay.Position = lnPos
             DisplayRecords(moDataTable.Rows(lnPos).Item(0).ToString, moDataTable.Rows(lnPos).Item(1).ToString)
         End If
@@ -632,6 +632,8 @@ Public Class frmcipscorebranchmaster
                             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
                             moLdcommFunc.LD_ClearControls(Me)
                             moLdcommFunc.LD_EnableChange(Me, False)
+                            mCucat = "R"
+                            DNFillDisplay.Enabled = True
 
                         End If
                     Else
