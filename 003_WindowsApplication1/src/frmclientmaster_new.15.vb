@@ -61,8 +61,8 @@ Partial Public Class FrmClientMaster_New
                     ' untouched.
                     If rsscommon.Rows.Count = 0 Then Exit Sub
                     strClientCode = ctxtClientCode.Text.ToString().Trim
-                    mnpcommonclientnumber = rsscommon.Rows(0).Item("nsdlclientcode")
-                    existingAccountType = rsscommon.Rows(0).Item("cdslclientcode")
+                    mnpcommonclientnumber = rsscommon.Rows(0).Item("CLTCODE")
+                    existingAccountType = rsscommon.Rows(0).Item("cdslcltcode")
 
                     AccountTypeValue = leAcType.EditValue
 
