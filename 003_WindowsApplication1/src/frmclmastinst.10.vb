@@ -70,11 +70,11 @@ Partial Public Class frmclmastinst
             lddtsstr15 = Format(Now, "ddMMyyyy") & ""
             lddtsstr15 = exportfilecode & lddtsstr15
             lddtsstr14 = "CLMST" & lddtsstr15
-            lddtsstr13 = "CLIND" & lddtsstr15
+            lddtsstr13 = lddtsstr14
 
             ' Encoding.Default writes in the machine's ANSI code page, so characters outside it
             ' are not kept as typed.
-            Dim swr As New IO.StreamWriter(_InstDatafilespath & lddtsstr14, False, System.Text.Encoding.Default)
+            Using swr As New IO.StreamWriter(_InstDatafilespath & lddtsstr14, False, System.Text.Encoding.Default)
             lddtsstr1 = ""
             ' Every field is followed by Mychar, including the last one, so this line ends with a
             ' delimiter. Field order is the file layout, so insert or move fields only in step
@@ -190,6 +190,7 @@ Partial Public Class frmclmastinst
             ' "<EOFF>"), so keep each one as written.
             swr.WriteLine("<##>" + Chr(13) + Chr(10))
             swr.Close()
+            End Using
 
             lddtsstr11 = "CLINF" + lddtsstr15
 
@@ -207,7 +208,7 @@ Partial Public Class frmclmastinst
             ' grid rows by client code below.
             lsInfile = _clientBaseServices.getInstitutionalClientMast(_nccServicecode, 14, "", CStr(_gClientcode), leldfirmname.EditValue.ToString(), "", "", "", "", "", "", "", "", _branchcode)
             Dsgltid = DirectCast(_CcmdataFunctions.GetData(lsInfile, _paramxmlstr, _userIp, _userId(0), strErr, _branchcode), DataTable)
-            Dim sw As New IO.StreamWriter(_InstDatafilespath & lddtsstr11, False, System.Text.Encoding.Default)
+            Using sw As New IO.StreamWriter(_InstDatafilespath & lddtsstr11, False, System.Text.Encoding.Default)
 
             '****Exchange codes setting for futures & option
 
@@ -291,9 +292,10 @@ Partial Public Class frmclmastinst
             ' "<EOF>" ends the exchange-code file and is written even when no row was exported.
             sw.WriteLine("<EOF>")
             sw.Close()
+            End Using
 
             lddtsstr10 = "CLISG" + lddtsstr15
-            lddtsstr9 = "Instclient_jun_segmentinformation" + lddtsstr15
+            lddtsstr9 = lddtsstr10
             Dim Sw2 As New IO.StreamWriter(_InstDatafilespath & lddtsstr10, False, System.Text.Encoding.Default)
 
             lddtsstr16 = ""
@@ -344,7 +346,7 @@ Partial Public Class frmclmastinst
 
             '*** Product Information
             lddtsstr5 = "CLIPR" & lddtsstr15
-            lddtsstr6 = "Instclient_prod_info" & lddtsstr15
+            lddtsstr6 = lddtsstr5
             Dim Sw1 As New IO.StreamWriter(_InstDatafilespath & lddtsstr5, False, System.Text.Encoding.Default)
             grvwldproductinformation.CloseEditor()
             grvwldproductinformation.ValidateEditor()
@@ -374,7 +376,7 @@ Partial Public Class frmclmastinst
             Sw1.Close()
 
             lddtsstr2 = "CLIJO" + lddtsstr15
-            lddtsstr7 = "Instclientjob bk" + lddtsstr15
+            lddtsstr7 = lddtsstr2
 
             ' A False result stops here. The master, exchange, segment and product files written
             ' above stay on disk.
@@ -412,7 +414,7 @@ Partial Public Class frmclmastinst
 
 
             lddtsstr11 = "CLITO" + lddtsstr15
-            lddtsstr16 = "Instclientjob to" + lddtsstr15
+            lddtsstr16 = lddtsstr11
 
             If (checkgridcontrolvalues(grvwldturnoverbrokerage)) = False Then
                 Exit Sub
@@ -444,7 +446,7 @@ Partial Public Class frmclmastinst
             Sw4.Close()
 
             lddtsstr3 = "CLIEX" + lddtsstr15
-            lddtsstr8 = "Instclientextzr bk" + lddtsstr15
+            lddtsstr8 = lddtsstr3
 
             If (checkgridcontrolvalues(grvwextrabrokerage)) = False Then
                 Exit Sub
