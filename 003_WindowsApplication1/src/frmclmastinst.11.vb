@@ -47,16 +47,15 @@ Partial Public Class frmclmastinst
                                     Or ((TypeOf (lcctrolitems.Control) Is DevExpress.XtraEditors.DateEdit)) _
                                     Or ((TypeOf (lcctrolitems.Control) Is DevExpress.XtraEditors.LookUpEdit)) Then
                                     If Not TypeOf (lcctrolitems.Control) Is DevExpress.XtraEditors.LookUpEdit Then
-                                        ' A control with no validation rule, or with an EditValue
-                                        ' of Nothing, throws inside this Try and is skipped
-                                        ' silently.
+                                        ' A control with no validation rule throws inside this Try
+                                        ' and is skipped silently.
                                         Try
                                             If Me.DxValidationProvider1.GetValidationRule(lcctrolitems.Control).ToString <> "" _
                                                 Or Me.DxValidationProvider1.GetValidationRule(lcctrolitems.Control).ToString.Trim <> "" Then
                                                 ' Only rules whose ErrorText is "Cannot be blank"
                                                 ' (case-insensitive) enforce a value here.
                                                 If Me.DxValidationProvider1.GetValidationRule(lcctrolitems.Control).ErrorText.ToString = "Cannot be blank" Then
-                                                    If lcctrolitems.Control.EditValue.ToString.Trim = "" Then
+                                                    If lcctrolitems.Control.EditValue Is Nothing OrElse lcctrolitems.Control.EditValue.ToString.Trim = "" Then
                                                         XtraMessageBox.Show(lcctrolitems.Text.Trim & "- cannot be blank", "Client Level Master")
                                                         CheckControlValiations = False
                                                         lcctrolitems.Control.Focus()
@@ -67,12 +66,10 @@ Partial Public Class frmclmastinst
                                         Catch ex As Exception
                                         End Try
                                     Else
-                                        ' Of the lookups, only these three are required. A Nothing
-                                        ' EditValue here falls through to the outer Catch, and the
-                                        ' function then returns True.
+                                        ' Of the lookups, only these three are required.
                                         If ((lcctrolitems.Control.Name = "lookuperectorscode") Or (lcctrolitems.Control.Name = "lookuprectforename") _
                                            Or (lcctrolitems.Control.Name = "lookuprectsurname")) Then
-                                            If lcctrolitems.Control.EditValue.ToString.Trim = "" Then
+                                            If lcctrolitems.Control.EditValue Is Nothing OrElse lcctrolitems.Control.EditValue.ToString.Trim = "" Then
                                                 XtraMessageBox.Show(lcctrolitems.Text.Trim & "- cannot be blank", "Client Level Master")
                                                 CheckControlValiations = False
                                                 lcctrolitems.Control.Focus()
@@ -157,6 +154,7 @@ Partial Public Class frmclmastinst
                     vclcode = grid.GetRowCellValue(lcrow, "ft3clientcode")
                     vpcode = grid.GetRowCellValue(lcrow, "ft3paramcode")
                     ft3sno = grid.GetRowCellValue(lcrow, "ft3sno")
+                    vdupcount = 0
                     For i = 0 To grid.RowCount - 1
                         If i <> lcrow Then
                             If grid.GetRowCellValue(i, "ft3clientcode") = vclcode _
@@ -165,7 +163,7 @@ Partial Public Class frmclmastinst
                                 ' Another row with the same client code, parameter code and ft3sno
                                 ' passes the check only when its ft3todate equals the marker. Any
                                 ' other match sets the flag to False.
-                                If grid.GetRowCellValue(i, "ft3todate") = "51058080" Then
+                                If Format(grid.GetRowCellValue(i, "ft3todate"), "ddMMyyyy") = "51058080" Then
                                     flagcheckupdate = True
                                     vdupcount = vdupcount + 1
                                     Exit For
@@ -186,12 +184,15 @@ Partial Public Class frmclmastinst
                         End If
 
                     Next
+                    If vdupcount = 0 Then
+                        flagcheckupdate = False
+                        Exit For
+                    End If
                 Else
                 End If
             Next
-            ' vdupcount is never reset between rows, so one pair found anywhere suppresses this
-            ' message. The message names the client and parameter codes of the last row read, not
-            ' necessarily the failing one.
+            ' The message names the client and parameter codes of the first row found without a
+            ' pair.
             If flagcheckupdate = False And vdupcount = 0 Then
                 XtraMessageBox.Show("Please Correct Value for the Client Code " & vclcode & " for the Parameter code " & vpcode & _
                  " in the Grid - " & grid.Name, CCMMSGCAPTION)
