@@ -41,7 +41,7 @@ Partial Public Class frmclmastinst
                     ' All three lookups follow the same steps. Build the query for this firm, add
                     ' the firm filter when the service is central, then add the fixed ending. For
                     ' Oracle, append the random key and encrypt.
-                    lcsql = objMasterother.getClientBrokUpdation(gpServiceTitle, 8, "", "", Me.leldfirmname.EditValue.ToString.Trim, "", 0, StringImp._Oracle, Nothing)
+                    lcsql = objMasterother.getClientBrokUpdation(gpServiceTitle, 8, "", "", Me.leldfirmname.EditValue.ToString.Trim, "", 0, StringReturn.SubBroker, Nothing)
                     If gpServiceCentric = ServiceCentric.Central Then lcsql += gpProc(StringImp.SubBrokerTable, StringImp.cu_firmcode, Me.leldfirmname.EditValue.ToString.Trim)
                     lcsql = lcsql + StringImp._complex_fin_params_length1_char_ret
                     If gpServiceProvider = StringImp._Oracle Then
