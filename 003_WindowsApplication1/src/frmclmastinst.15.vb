@@ -91,6 +91,8 @@ Partial Public Class frmclmastinst
             End If
         Catch ex As Exception
             WriteToLog(ex, Nothing)
+        Finally
+            frmcomsearch.Dispose()
         End Try
     End Sub
 
@@ -121,6 +123,7 @@ Partial Public Class frmclmastinst
                 If ctxtClientCode.Text.Trim = "" Then
                     Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("UserCode can't be empty...", "Validate", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ctxtClientCode.Focus()
+                    e.Cancel = True
                     Exit Sub
                 End If
             End If
@@ -214,6 +217,7 @@ Partial Public Class frmclmastinst
             DxValidationProvider1.EnableValidation()
         Catch ex As Exception
             WriteToLog(ex, Nothing)
+            e.Cancel = True
         End Try
     End Sub
 
