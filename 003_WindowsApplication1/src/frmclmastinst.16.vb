@@ -32,6 +32,7 @@ Partial Public Class frmclmastinst
                     strstatus = objGeneral.getInstitutionalClientMast(gstrdownclient, 20, "", "", leldfirmname.EditValue.ToString().Trim(), ctxtLDowncode.Text.Trim(), "", "", "", "", "", "", "", gstrnewconnectiontype)
                     strquery = mobjclsvalidate.GetRecord(strstatus, gstrnewconnectiontype)
                     If strquery.Trim = "" Then
+                        e.Cancel = True
                         ctxtLDowncode.Focus()
                         Return
                     End If
@@ -135,6 +136,7 @@ Partial Public Class frmclmastinst
                     oVal = New clsValidate
                     strquery = oVal.GetRecord(strstatus, gstrnewconnectiontype)
                     If strquery.Trim = "" Then
+                        e.Cancel = True
                         ctxtLDTerminalID.Focus()
                         Return
 
@@ -171,7 +173,7 @@ Partial Public Class frmclmastinst
                         Dim i As Integer
                         i = CInt(strquery)
                         strstatus = ""
-                        strstatus = objGeneral.getInstitutionalClientMast(gstrdownclient, 22, "", i, "", "", "", "", "", "", "", "", "", gstrnewconnectiontype)
+                        strstatus = objGeneral.getInstitutionalClientMast(gstrdownclient, 23, "", i, "", "", "", "", "", "", "", "", "", gstrnewconnectiontype)
                         strquery = oVal.GetRecord(strstatus, gstrnewconnectiontype)
                         Dim result2 As DialogResult = XtraMessageBox.Show("This TerminalID is already assign to " + strquery, "Could not edit, Please Contact Administrator")
                         strstatus = objGeneral.getInstitutionalClientMast(gstrdownclient, 20, "", "", leldfirmname.EditValue.ToString().Trim(), ctxtLDowncode.Text.Trim(), "", "", "", "", "", "", "", gstrnewconnectiontype)
