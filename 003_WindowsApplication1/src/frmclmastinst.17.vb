@@ -75,6 +75,7 @@ Partial Public Class frmclmastinst
             If sCOMP_LOC = "" Then Return
             If leldfirmname.Text.Trim() = "" Then
                 XtraMessageBox.Show("Please Enter Firm Name", Me.Text)
+                e.Cancel = True
                 leldfirmname.Focus()
                 Return
             End If
@@ -94,6 +95,7 @@ Partial Public Class frmclmastinst
                 If IsDBNull(grvwldjobbingbrokerage.GetRowCellValue(nwronloc, "dt_valid_upto_date")) Then
 
                     Dim ldresult As DialogResult = XtraMessageBox.Show("Please Specify Brokerage Validity Date,", "Brokerage can not be saved.")
+                    e.Allow = False
                     Exit Sub
                 End If
                 ' An overlap with an earlier row resets this row's validity to 31-DEC-2999.
@@ -162,7 +164,7 @@ Partial Public Class frmclmastinst
             gbDisplayJobBrok = True
             gbJobBrokSelected = False
             gsJobBrokFirmName = CStr(leldfirmname.EditValue)
-            Dim lcbrokcode As String = grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("VC_BROKERAGE_CODE")).ToString()
+            Dim lcbrokcode As String = Convert.ToString(grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("VC_BROKERAGE_CODE")))
             Dim lofrm As New frmDisplayJobBrok(lcbrokcode)
             lofrm.ShowDialog(Me)
             lofrm = Nothing
@@ -224,7 +226,7 @@ Partial Public Class frmclmastinst
                 End If
                 ' A period that ends gets a follow-up row with the same exchange, book type,
                 ' product and codes, valid to 31-DEC-2999.
-                If Format(grvwldjobbingbrokerage.GetRowCellValue(nwronloc, "dt_valid_upto_date"), "dd-MMM-yyyy").ToString() < "31-DEC-2999" Then
+                If CDate(grvwldjobbingbrokerage.GetRowCellValue(nwronloc, "dt_valid_upto_date")).Date < New Date(2999, 12, 31) Then
                     lcdate = (grvwldjobbingbrokerage.GetRowCellValue(nwronloc, "VC_BROKERAGE_CODE")).ToString()
                     ' AddNewRow moves focus to the new row, so the original handle is kept and
                     ' restored after the commit.
