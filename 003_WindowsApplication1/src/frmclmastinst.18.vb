@@ -51,6 +51,7 @@ Partial Public Class frmclmastinst
             Dim slcode As String = grvwldturnoverbrokerage.GetRowCellValue(grvwldturnoverbrokerage.FocusedRowHandle, grvwldturnoverbrokerage.Columns("trcode")).ToString()
             Dim frmlookup As New frmDisplayTurnover(slcode)
             frmlookup.ShowDialog()
+            frmlookup.Dispose()
         End If
     End Sub
 
@@ -64,8 +65,8 @@ Partial Public Class frmclmastinst
 
             If leldfirmname.EditValue.ToString.Trim <> "" Then
                 curRowhndlprt = grvwldturnoverbrokerage.FocusedRowHandle
-                ' A negative handle, such as a new-item row, is read as row 0.
-                If curRowhndlprt < 0 Then curRowhndlprt = 0
+                ' An invalid handle leaves the handler; a new-item row is read through its own handle.
+                If Not grvwldturnoverbrokerage.IsValidRowHandle(curRowhndlprt) Then Exit Sub
 
                 If grvwldturnoverbrokerage.GetRowCellValue(curRowhndlprt, "acctcode").ToString.Trim = "" Then
                     Exit Sub
@@ -111,7 +112,7 @@ Partial Public Class frmclmastinst
 
                         ' Only a row whose date is before 01/01/2020 is split; the original row
                         ' keeps its entered date.
-                        If Format(grvwldturnoverbrokerage.GetRowCellValue(curRowhndlprt, "initdate"), "MM/dd/yyyy").ToString < "01/01/2020" Then
+                        If CDate(grvwldturnoverbrokerage.GetRowCellValue(curRowhndlprt, "initdate")) < CDate("01/01/2020") Then
 
                             passval = grvwldturnoverbrokerage.GetRowCellValue(curRowhndlprt, "trcode").ToString
 
@@ -182,6 +183,7 @@ Partial Public Class frmclmastinst
             Dim slcode As String = grvwextrabrokerage.GetRowCellValue(grvwextrabrokerage.FocusedRowHandle, grvwextrabrokerage.Columns("broknflag")).ToString()
             Dim frmlookup As New frmLanbeDexExtracharge(slcode)
             frmlookup.ShowDialog(Me)
+            frmlookup.Dispose()
             frmlookup = Nothing
         End If
     End Sub
