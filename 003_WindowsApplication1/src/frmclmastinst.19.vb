@@ -44,6 +44,7 @@ Partial Public Class frmclmastinst
 
             If grvwextrabrokerage.GetRowCellValue(rowid, "scheme_cd").ToString.Trim = "" Then Exit Sub
 
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
             If e.PrevFocusedColumn.FieldName = "yer_broker_rate" Then
                 ' After Cancel clears saletable, leaving this column no longer offers the
                 ' fill-down while the flag stays False.
