@@ -147,7 +147,7 @@ Partial Public Class frmclmastinst
             End If
             ' F2 opens the city search only after a correspondence state is chosen. The state
             ' text, in upper case, is the search condition.
-            If UCase(Trim(leGencorrestate.EditValue.ToString)) <> "" Then
+            If UCase(Trim(Convert.ToString(leGencorrestate.EditValue))) <> "" Then
                 If e.KeyCode = Keys.F2 Then
                     mcSearchAmbulatory = "Adfmf_Citymaster"
                     mcSearchAmbulatorycondition = UCase(leGencorrestate.Text)
@@ -166,6 +166,8 @@ Partial Public Class frmclmastinst
             End If
         Catch ex As Exception
             handle_error(ex, Nothing)
+        Finally
+            frmSearch.Dispose()
         End Try
     End Sub
 
@@ -179,7 +181,7 @@ Partial Public Class frmclmastinst
             ' When mVGlbValues(16) is "Y", a city and state pair rejected by the city master is
             ' cleared and refocused before the second lookup below.
             If mVGlbValues(16) = "Y" Then
-                If ctxtGencorrecity.Text.Trim <> "" And UCase(Trim(leGencorrestate.EditValue.ToString)) <> "" Then
+                If ctxtGencorrecity.Text.Trim <> "" AndAlso UCase(Trim(Convert.ToString(leGencorrestate.EditValue))) <> "" Then
                     If Not ValidateEntry("Adfmf_Citymaster", ctxtGencorrecity.Text.Trim, leGencorrestate.EditValue, "", "") Then
                         ctxtGencorrecity.Text = String.Empty
                         ctxtGencorrecity.Focus()
@@ -220,6 +222,7 @@ Partial Public Class frmclmastinst
                 ' A malformed address returns focus to the box and skips every later check.
                 If Not (_objCommonFunctions.LD_EmailCheck(sender.Text, True)) Then
                     sender.Focus()
+                    e.Cancel = True
                     _objCommonFunctions = Nothing
 
                     Exit Sub
