@@ -114,6 +114,7 @@ Partial Public Class frmclmastinst
                 ' example, "12.34.56" becomes "123456".
                 If IsNumeric(mcObject.Text.ToString.Trim.Replace(".", "")) Then
                     Dresult = XtraMessageBox.Show(Invalid_Input, Ccm_Alert)
+                    mcCancel.Cancel = True
                     mcObject.Focus()
                     Exit Sub
                 End If
