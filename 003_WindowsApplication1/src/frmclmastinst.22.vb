@@ -69,7 +69,7 @@ Partial Public Class frmclmastinst
                 End If
             End If
             If docType2(16) = sptype2(1186813) Then
-                If ctxtGenpermline1.Text.Trim.ToUpper = ctxtGenpermline2.Text.Trim.ToUpper Then
+                If ctxtGenpermline2.Text.Trim <> "" AndAlso ctxtGenpermline1.Text.Trim.ToUpper = ctxtGenpermline2.Text.Trim.ToUpper Then
                     XtraMessageBox.Show(sptype2(1385619), sptype2(1385571))
                     ctxtGenpermline2.Text = ""
                     ctxtGenpermline2.Focus()
@@ -195,6 +195,8 @@ Partial Public Class frmclmastinst
             End If
         Catch ex As Exception
             ErrorMsg(ex, Nothing)
+        Finally
+            frmObj.Dispose()
         End Try
     End Sub
 
