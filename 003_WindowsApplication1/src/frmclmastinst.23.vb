@@ -48,7 +48,7 @@ Partial Public Class frmclmastinst
                         End If
                         ls_chklen = sender.EditValue.Trim.ToString.Substring(i, 1)
                         If ls_chklen <> "-" And ls_chklen <> "+" Then
-                            If (ls_chklen < "A" Or ls_chklen > "Z") Or ls_chklen >= "a" Or ls_chklen <= "z" Then
+                            If (ls_chklen < "A" Or ls_chklen > "Z") And (ls_chklen < "a" Or ls_chklen > "z") Then
                                 num = num + 1
                             End If
                         End If
@@ -120,7 +120,7 @@ Partial Public Class frmclmastinst
                     End If
                     ls_chklen = sender.EditValue.Trim.ToString.Substring(i, 1)
                     If ls_chklen <> "-" And ls_chklen <> "+" Then
-                        If (ls_chklen < "A" Or ls_chklen > "Z") Or ls_chklen >= "a" Or ls_chklen <= "z" Then
+                        If (ls_chklen < "A" Or ls_chklen > "Z") And (ls_chklen < "a" Or ls_chklen > "z") Then
                             num = num + 1
                         End If
                     End If
@@ -203,6 +203,8 @@ Partial Public Class frmclmastinst
             End If
         Catch ex As Exception
             SetError(ex, Nothing)
+        Finally
+            obj.Dispose()
         End Try
     End Sub
 
