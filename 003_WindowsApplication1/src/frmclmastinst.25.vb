@@ -124,7 +124,7 @@ Partial Public Class frmclmastinst
 
         If rno.Trim = String.Empty Then
             Dim result As DialogResult = XtraMessageBox.Show("Dummy ClientCode does not exist. Please try again with a correct Dummy ClientCode.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Hand)
-            ctxtDummyClientcode.Focus()
+            e.Cancel = True
             Exit Sub
         End If
 
@@ -157,7 +157,7 @@ Partial Public Class frmclmastinst
         Dim strSql As String = ""
         Dim strschdesc As String = ""
         Dim dtmain As New DataTable
-        If ctxtDummyClientcode.Text.Trim = String.Empty Then
+        If Ctxtdisplayowncode.Text.Trim = String.Empty Then
             Exit Sub
         End If
         strSql = objclmasteroth.getInstitutionalClientMast(gProjectCode, 13, Ctxtdisplayowncode.Text.Trim, "", "", "", Ctxtdisplayowncode.Text.Trim, "", "", "", "", "", "", gDbNo)
