@@ -116,6 +116,8 @@ Partial Public Class frmclmastinst
         Catch lcErr As Exception
             gfncErrorDetail(lcErr, Me)
             Exit Sub
+        Finally
+            lcfrmBrowse.Dispose()
         End Try
     End Sub
 
@@ -161,10 +163,9 @@ Partial Public Class frmclmastinst
                     ctxtDisplaybranchcode.Text = Trim(lcDtstatus.Rows(0)("BE_BRNCODE").ToString)
                     ctxtLDBranchcode.Text = Trim(lcDtstatus.Rows(0)("BE_BRNCODE").ToString)
                     sblblClstatus.Text = Trim(lcDtstatus.Rows(0)("BE_CLSTATUS").ToString)
-                    ' Substring(0, 10) throws if the inward date text is shorter than ten
-                    ' characters. The Catch then reports the error, and the remaining labels and
-                    ' the Show calls are skipped.
-                    sblbldtInward.Text = Trim(lcDtstatus.Rows(0)("BE_DTINWARD").ToString).Trim.Substring(0, 10)
+                    ' Only the first ten characters of the inward date text are shown; shorter
+                    ' text is shown whole.
+                    sblbldtInward.Text = Mid(Trim(lcDtstatus.Rows(0)("BE_DTINWARD").ToString).Trim, 1, 10)
                     sblblmaker.Text = Trim(lcDtstatus.Rows(0)("BE_MAKER").ToString)
                     'tabpage1
                     ShowGeneralinfo(nbaccountid)
