@@ -62,8 +62,8 @@ Partial Public Class frmclmastinst
                 chkldfoturnover.Checked = IIf(mrsrefresh.Rows(0).Item("contractFoTurBroY").ToString = "Y", CheckState.Checked, CheckState.Unchecked)
                 ' These flag columns are compared to the number 1 rather than to "Y". Only a value
                 ' equal to 1 checks the box.
-                chkldmarginclient.Checked = IIf(mrsrefresh.Rows(0).Item("ccmarginY") = 1, CheckState.Checked, CheckState.Unchecked)
-                chkldstorenetretain4.Checked = IIf(mrsrefresh.Rows(0).Item("storonetoret4Y") = 1, CheckState.Checked, CheckState.Unchecked)
+                chkldmarginclient.Checked = IIf(Not IsDBNull(mrsrefresh.Rows(0).Item("ccmarginY")) AndAlso mrsrefresh.Rows(0).Item("ccmarginY") = 1, CheckState.Checked, CheckState.Unchecked)
+                chkldstorenetretain4.Checked = IIf(Not IsDBNull(mrsrefresh.Rows(0).Item("storonetoret4Y")) AndAlso mrsrefresh.Rows(0).Item("storonetoret4Y") = 1, CheckState.Checked, CheckState.Unchecked)
                 chkldportfolio.Checked = IIf(mrsrefresh.Rows(0).Item("portfolioY").ToString = "Y", CheckState.Checked, CheckState.Unchecked)
                 chkldinstpagebreak.Checked = IIf(mrsrefresh.Rows(0).Item("instpagebreakY").ToString = "Y", CheckState.Checked, CheckState.Unchecked)
                 chkldServicetax.Checked = IIf(mrsrefresh.Rows(0).Item("ldServicetaxofbillY").ToString = "Y", CheckState.Checked, CheckState.Unchecked)
@@ -86,12 +86,12 @@ Partial Public Class frmclmastinst
                 leldstpprovider.Text = Trim(mrsrefresh.Rows(0).Item("STPProvider").ToString)
 
                 chkldstptradebreakup.Checked = IIf(mrsrefresh.Rows(0).Item("STPTradeBreakup").ToString = "Y", CheckState.Checked, CheckState.Unchecked)
-                chkParentscheme.Checked = IIf(mrsrefresh.Rows(0).Item("ChkParentSch") = 1, CheckState.Checked, CheckState.Unchecked)
+                chkParentscheme.Checked = IIf(Not IsDBNull(mrsrefresh.Rows(0).Item("ChkParentSch")) AndAlso mrsrefresh.Rows(0).Item("ChkParentSch") = 1, CheckState.Checked, CheckState.Unchecked)
                 ctxt6A7Abankcode.Text = Trim(mrsrefresh.Rows(0).Item("ccabankcode").ToString)
                 ctxt6A7Ataxesinclusive.Checked = IIf(mrsrefresh.Rows(0).Item("ccataxinclusiveY").ToString = "PS", CheckState.Checked, CheckState.Unchecked)
 
                 ctxtomgeoAcronym.Text = Trim(mrsrefresh.Rows(0).Item("ccOmgeoAcronym").ToString)
-                chkomgeoClient.Checked = IIf(mrsrefresh.Rows(0).Item("ccOmgeoclientY") = 1, CheckState.Checked, CheckState.Unchecked)
+                chkomgeoClient.Checked = IIf(Not IsDBNull(mrsrefresh.Rows(0).Item("ccOmgeoclientY")) AndAlso mrsrefresh.Rows(0).Item("ccOmgeoclientY") = 1, CheckState.Checked, CheckState.Unchecked)
                 ctxtbsecustodian.Text = Trim(mrsrefresh.Rows(0).Item("BSECustodian").ToString)
                 ctxtnsecustodian.Text = Trim(mrsrefresh.Rows(0).Item("NseCustodian").ToString)
                 ctxtMCXCash.Text = Trim(mrsrefresh.Rows(0).Item("MCXCashcustodian").ToString)
