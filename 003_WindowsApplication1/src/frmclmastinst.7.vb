@@ -26,6 +26,10 @@ Partial Public Class frmclmastinst
         ' same client and firm.
         strQuery = masterOther.getInstitutionalClientMast(clogin.UserName, 9, "", intClientId, leldfirmname.EditValue, "", "", "", "", "", "", "", "", clogin.SessionId)
         dtResult = clsDBUtils.GetDataTable(strQuery, clogin.ServerName, clogin.DatabaseName, clogin.ConnectionParams(0), strError, clogin.SessionId)
+        If Not String.IsNullOrEmpty(strError) Then
+            DevExpress.XtraEditors.XtraMessageBox.Show(strError)
+            strError = ""
+        End If
         If dtResult IsNot Nothing Then
             If dtResult.Rows.Count > 0 Then
                 GrConldexchsettings.DataSource = dtResult.DefaultView
@@ -41,6 +45,10 @@ Partial Public Class frmclmastinst
         'jobbing type
         strQuery = masterOther.getClientBrokUpdation(clogin.UserName, 9, "", "", leldfirmname.EditValue.ToString.Trim(), strScheme, intClientId, BrokerageType.Jobbing, clogin.SessionId)
         dtResult = clsDBUtils.GetDataTable(strQuery, clogin.ServerName, clogin.DatabaseName, clogin.ConnectionParams(0), strError, clogin.SessionId)
+        If Not String.IsNullOrEmpty(strError) Then
+            DevExpress.XtraEditors.XtraMessageBox.Show(strError)
+            strError = ""
+        End If
         If dtResult IsNot Nothing Then
             If dtResult.Rows.Count > 0 Then
                 grconldjobbingbrokerage.DataSource = dtResult.DefaultView
@@ -57,6 +65,10 @@ Partial Public Class frmclmastinst
         'turnover brokerage
         strQuery = masterOther.getClientBrokUpdation(clogin.UserName, 9, "", "", leldfirmname.EditValue.ToString.Trim(), strScheme, intClientId, BrokerageType.Turnover, clogin.SessionId)
         dtResult = clsDBUtils.GetDataTable(strQuery, clogin.ServerName, clogin.DatabaseName, clogin.ConnectionParams(0), strError, clogin.SessionId)
+        If Not String.IsNullOrEmpty(strError) Then
+            DevExpress.XtraEditors.XtraMessageBox.Show(strError)
+            strError = ""
+        End If
         If dtResult IsNot Nothing Then
             If dtResult.Rows.Count > 0 Then
                 grconldturnoverbrokerage.DataSource = dtResult.DefaultView
@@ -70,6 +82,10 @@ Partial Public Class frmclmastinst
         ''extra brokerage
         strQuery = masterOther.getClientBrokUpdation(clogin.UserName, 9, "", "", leldfirmname.EditValue.ToString.Trim(), strScheme, intClientId, BrokerageType.Extra, clogin.SessionId)
         dtResult = clsDBUtils.GetDataTable(strQuery, clogin.ServerName, clogin.DatabaseName, clogin.ConnectionParams(0), strError, clogin.SessionId)
+        If Not String.IsNullOrEmpty(strError) Then
+            DevExpress.XtraEditors.XtraMessageBox.Show(strError)
+            strError = ""
+        End If
         If dtResult IsNot Nothing Then
             If dtResult.Rows.Count > 0 Then
                 grconldextrabrokerage.DataSource = dtResult.DefaultView
@@ -82,6 +98,10 @@ Partial Public Class frmclmastinst
         'segment information
         strQuery = masterOther.getInstitutionalClientMast(clogin.UserName, 10, "", intClientId, leldfirmname.EditValue, "", "", "", "", "", "", "", "", clogin.SessionId)
         dtResult = clsDBUtils.GetDataTable(strQuery, clogin.ServerName, clogin.DatabaseName, clogin.ConnectionParams(0), strError, clogin.SessionId)
+        If Not String.IsNullOrEmpty(strError) Then
+            DevExpress.XtraEditors.XtraMessageBox.Show(strError)
+            strError = ""
+        End If
         If dtResult IsNot Nothing Then
             If dtResult.Rows.Count > 0 Then
                 grconldsegmentinformation.DataSource = dtResult.DefaultView
@@ -102,6 +122,10 @@ Partial Public Class frmclmastinst
         'product info
         strQuery = masterOther.getInstitutionalClientMast(clogin.UserName, 11, "", intClientId, leldfirmname.EditValue, "", "", "", "", "", "", "", "", clogin.SessionId)
         dtResult = clsDBUtils.GetDataTable(strQuery, clogin.ServerName, clogin.DatabaseName, clogin.ConnectionParams(0), strError, clogin.SessionId)
+        If Not String.IsNullOrEmpty(strError) Then
+            DevExpress.XtraEditors.XtraMessageBox.Show(strError)
+            strError = ""
+        End If
         If dtResult IsNot Nothing Then
             If dtResult.Rows.Count > 0 Then
                 grconldproductinformation.DataSource = dtResult.DefaultView
