@@ -116,9 +116,9 @@ Partial Public Class frmclmastinst
                 WaitForm.Instance("Caption", Nothing) = False
                 ' The first two characters of the procedure's reply are a status tag and the rest
                 ' is the message, so the reply must be at least two characters long. When the tag
-                ' equals CERRORTAG, the form is cleared for a new entry. Any other tag shows the
-                ' message and leaves the entered values in place.
-                If cmdString.Substring(0, 2) <> CERRORTAG Then
+                ' equals CERRORTAG, the message is shown and the entered values stay in place. Any
+                ' other tag shows the message and clears the form for a new entry.
+                If cmdString.Substring(0, 2) = CERRORTAG Then
                     XtraMessageBox.Show(cmdString.Substring(2), CCMMsgConstants.CCMMsgQuestionCaption & Me.Text, MessageBoxButtons.OK)
                 Else
                     XtraMessageBox.Show(cmdString.Substring(2), CCMMsgConstants.CCMMsgQuestionCaption & Me.Text, MessageBoxButtons.OK)
