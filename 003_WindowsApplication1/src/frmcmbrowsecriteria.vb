@@ -47,8 +47,8 @@ Public Class FrmCMBrowseCriteria
             ' <table> = ?" placeholder.
             For lnI As Integer = 0 To grVwSelect.RowCount - 1
                 ' A ticked box holds 1, the ValueChecked of RepCheckEdit.
-                If CDbl(grVwSelect.GetRowCellValue(lnI, "NSELECTION").ToString.Trim) = 1 Then
-                    If lcCheckRepconvert.IndexOf(UCase(grVwSelect.GetRowCellValue(lnI, "CTABLENAME"))) <= 0 Then
+                If Val(grVwSelect.GetRowCellValue(lnI, "NSELECTION").ToString.Trim) = 1 Then
+                    If (lcCheckRepconvert & " ").IndexOf(" " & grVwSelect.GetRowCellValue(lnI, "CTABLENAME").ToString.Trim & " ", StringComparison.OrdinalIgnoreCase) <= 0 Then
                         lcCheckRepconvert = lcCheckRepconvert & " " & grVwSelect.GetRowCellValue(lnI, "CTABLENAME").ToString.Trim
                         lcReplaceCon += " and " & grVwSelect.GetRowCellValue(lnI, "CTABLENAME").ToString.Trim & " = ?"
                     End If
@@ -58,13 +58,17 @@ Public Class FrmCMBrowseCriteria
             ' Second pass: one condition per ticked row. Option Compare Text makes these
             ' condition-name comparisons case-insensitive.
             For lnI As Integer = 0 To grVwSelect.RowCount - 1
-                If CDbl(grVwSelect.GetRowCellValue(lnI, "NSELECTION").ToString.Trim) = 1 Then
+                If Val(grVwSelect.GetRowCellValue(lnI, "NSELECTION").ToString.Trim) = 1 Then
                     ' A Between row with an empty first value adds no condition at all.
                     If grVwSelect.GetRowCellValue(lnI, "CCONDITION").ToString.Trim = "Between" AndAlso _
                         grVwSelect.GetRowCellValue(lnI, "CFILTERVALUE1").ToString.Trim = "" Then
                     ElseIf grVwSelect.GetRowCellValue(lnI, "CDATATYPE").ToString.Trim = "D" Then
                         ' No condition chosen on a date row means "on or after" the first value.
                         If grVwSelect.GetRowCellValue(lnI, "CCONDITION").ToString.Trim = "" Then
+                            lcReplaceCon += " and " & grVwSelect.GetRowCellValue(lnI, "CTABLENAME").ToString.Trim & "." & grVwSelect.GetRowCellValue(lnI, "CCOLUMNNAME").ToString.Trim & _
+                            " >= " + DateFilterText(grVwSelect.GetRowCellValue(lnI, "CFILTERVALUE1")) & ""
+                        ElseIf grVwSelect.GetRowCellValue(lnI, "CCONDITION").ToString.Trim = "Between" AndAlso _
+                            Convert.ToString(grVwSelect.GetRowCellValue(lnI, "CFILTERVALUE2")).Trim = "" Then
                             lcReplaceCon += " and " & grVwSelect.GetRowCellValue(lnI, "CTABLENAME").ToString.Trim & "." & grVwSelect.GetRowCellValue(lnI, "CCOLUMNNAME").ToString.Trim & _
                             " >= " + DateFilterText(grVwSelect.GetRowCellValue(lnI, "CFILTERVALUE1")) & ""
                         ElseIf grVwSelect.GetRowCellValue(lnI, "CCONDITION").ToString.Trim = "Between" Then
@@ -96,7 +100,8 @@ Public Class FrmCMBrowseCriteria
 
             lcconversion = ""
             ' Six empty arguments come first, and a seventh when system parameter 16 is "True".
-            ' After them come the table list and the condition text, appended as built.
+            ' After them come the table list and the condition text, each as a quoted string, then
+            ' the closing parenthesis.
             lcconversion += "CALL MDITableBrowseStatic"
             lcconversion += "('' "
             lcconversion += ",''"
@@ -108,8 +113,8 @@ Public Class FrmCMBrowseCriteria
             If gcSysParameters(16) = "True" Then
                 lcconversion += ",''"
             End If
-            lcconversion += lcCheckRepconvert
-            lcconversion += lcReplaceCon
+            lcconversion += ",'" & lcCheckRepconvert.Replace("'", "''") & "'"
+            lcconversion += ",'" & lcReplaceCon.Replace("'", "''") & "')"
 
 
             With pcBrowse
@@ -129,6 +134,7 @@ Public Class FrmCMBrowseCriteria
                 pcBrowRetString = pcBrowse.pcBrowRetString
                 Me.Close()
             End If
+            pcBrowse.Dispose()
 
 
         Catch ex As Exception
@@ -136,18 +142,19 @@ Public Class FrmCMBrowseCriteria
         End Try
     End Sub
     ''' <summary>
-    ''' Keeps only the first 10 characters, the length of a dd/MM/yyyy value. TryParse only checks
-    ''' that they read as a date and the text is returned unchanged. A failed parse throws, and the
-    ''' caller's Catch reports it.
+    ''' A date value is written as dd/MM/yyyy; text keeps only the part before any time. TryParse only
+    ''' checks that it reads as a date and the text is returned in single quotes. A failed parse throws,
+    ''' and the caller's Catch reports it.
     ''' </summary>
     Private Function DateFilterText(ByVal value As Object) As String
-        ' Input shorter than 10 characters makes Substring throw.
-        Dim lcText As String = value.ToString.Trim.Substring(0, 10)
+        If TypeOf value Is Date Then Return "'" & CDate(value).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "'"
+        Dim lcText As String = Convert.ToString(value).Trim
+        If lcText.IndexOf(" ") > 0 Then lcText = lcText.Substring(0, lcText.IndexOf(" "))
         Dim ldDate As Date
         If Not Date.TryParse(lcText, ldDate) Then
             Throw New FormatException("Invalid date value: " & lcText)
         End If
-        Return lcText
+        Return "'" & lcText & "'"
     End Function
     Private Sub fillSelectgrid()
         Try
@@ -251,7 +258,7 @@ Public Class FrmCMBrowseCriteria
             ' ColumnEdit belongs to the whole column, so this swap changes the editor for every
             ' row. The focused row's choice stays until the next swap.
             If grVwSelect.FocusedColumn.FieldName = "CFILTERVALUE1" Or grVwSelect.FocusedColumn.FieldName = "CFILTERVALUE2" Then
-                Select Case grVwSelect.GetRowCellValue(lnselectrow, "CFIELDNAME")
+                Select Case grVwSelect.GetRowCellValue(lnselectrow, "CDATATYPE").ToString.Trim
                     Case "C"
                         grVwSelect.Columns(grVwSelect.FocusedColumn.FieldName).ColumnEdit = Repdatemodi
                     Case "L"
