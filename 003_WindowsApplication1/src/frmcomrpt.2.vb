@@ -176,13 +176,14 @@ Partial Public Class frmcomrpt
 
     Private Sub frmcomrpt_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
-            If e.KeyCode = Keys.Escape Then
+            If e.KeyCode = Keys.Escape And Not e.Control Then
                 ' Escape re-enables the criteria button.
                 btncriteria.Enabled = True
             Else
                 If e.Control = True Then
                     If e.KeyValue = 27 Then
-                        Call Me.Close()
+                        ' Closing goes through Exit, whose confirmed close lets FormClosing pass.
+                        btnExit_Click(sender, e)
                     ElseIf e.KeyValue = 69 Then
                         ' The result value is set before btnExit_Click so the filter control holds
                         ' it when the exit handler runs.
