@@ -35,15 +35,14 @@ Partial Public Class frmcomrpt
 
     ''' <summary>
     ''' Returns the first failing message, in order: From Date missing or invalid, then end date
-    ''' missing, invalid or earlier than From Date. Returns "" when every check passes. The incoming
-    ''' cmsg is discarded.
+    ''' missing, invalid or earlier than From Date (checked for the end date only, so that From Date
+    ''' can be left for it). Returns "" when every check passes. The incoming cmsg is discarded.
     ''' </summary>
     Private Function validate(ByVal cfld As Object, ByVal cmsg As String) As Object
         Try
             Dim msgtxt As String = ""
             cmsg = ""
-            ' Option Compare Text makes this type-name comparison case-insensitive.
-            If cfld.GetType().ToString = "DevExpress.XtraEditors.SearchLookUpEdit" Then
+            If cfld Is Me.ddpFromdate OrElse cfld Is Me.ddpTodate Then
                 If IsDBNull(Me.ddpFromdate.Text) Or Me.ddpFromdate.Text = Nothing Then
                     cmsg = "Please enter From Date" : Return cmsg
                 Else
@@ -53,7 +52,7 @@ Partial Public Class frmcomrpt
                 End If
             End If
 
-            If cfld.GetType().ToString = "DevExpress.XtraEditors.SearchLookUpEdit" Then
+            If cfld Is Me.ddpTodate Then
                 If IsDBNull(Me.ddpTodate.Text) Or Me.ddpTodate.Text = Nothing Then
                     cmsg = "Please enter Effect Upto Date" : Return cmsg
                 Else
@@ -98,7 +97,7 @@ Partial Public Class frmcomrpt
 
     Public Sub frmsearch(ByVal cfld As Object)
         Try
-            Dim searchForm As New frmCommonSearch
+            Using searchForm As New frmCommonSearch
             Dim results() As String
             Dim positions As Integer
             Dim dbtype As String = ""
@@ -116,6 +115,7 @@ Partial Public Class frmcomrpt
                 positions = .Position
 
             End With
+            End Using
         Catch ex As Exception
             Call FaultText(ex, Me)
         End Try
