@@ -516,7 +516,7 @@ Public Class frmdashboard
                 sqlUCCmodify = ""
                 sqlUCCmodify = objClientReports.getUCCExpRpt(Material.TableId, 3, "", 0, "", "", dtpFromDate.Text, dtpTodate.Text, cbodslsubsequent, "", "", "", "", "", "", "", "", "", "", "", "", String.Empty, CCMService.TableID.SharedVariable.UCCMODIFY, vrowhandle, Material.ApplicationType, String.Empty, Material.MenuName.Tranaction)
                 dsloadmod = New DataTable
-                dsloadmod = oCommon.GetItemsFromQuery(sqlUCCmodify, Material.DBType, Material.ConString, Material.LoginId(0), msg, Nothing)
+                dsloadmod = oCommon.GetItemsFromQuery(sqlUCCmodify, Material.DBType, Material.ConString, Material.LoginId(0), msg, Material.ApplicationType)
             ElseIf e.RowHandle = rowhandle And e.Column.ToString.ToUpper = "PAN" Then
                 sqlUCCmodify = ""
                 sqlUCCmodify = objClientReports.getUCCExpRpt(Material.TableId, 3, "", 0, "", "", dtpFromDate.Text, dtpTodate.Text, cbodslsubsequent, "", "", "", "", "", "", "", "", "", "", "", "", String.Empty, CCMService.TableID.SharedVariable.UCCMODIFY, vrowhandle, Material.ApplicationType, String.Empty, Material.MenuName.Tranaction)
