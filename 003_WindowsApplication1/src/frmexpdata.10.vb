@@ -174,7 +174,9 @@ Partial Public Class frmexpdata
 					If UCase(SourceFile) <> UCase(TargetFile) Then
 						Dim flgstatus As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
 						flg = True
-						Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+						If flgstatus Then
+							Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+						End If
 					End If
 					msg = "Data Exported Successfully in path = " + TableName + "" + TargetFile
 					Dim userChoice As DialogResult = XtraMessageBox.Show(Me, msg, "" + Text)
@@ -197,7 +199,7 @@ Partial Public Class frmexpdata
 							dtData = GetServiceData(strSql, DbServer, DbUser, DbParams(0), strError, SqlEncryptFlag)
 							' An empty result is retried once with a second query built the same
 							' way.
-							If dtData.Rows.Count = 0 Or dtData Is Nothing Then
+							If dtData Is Nothing OrElse dtData.Rows.Count = 0 Then
 								Dim strRetrySql As String = "" + grVwMain.GetRowCellValue(intRow, "").ToString.Trim.Replace("'", "''") + ""
 								If SqlEncryptFlag = "" Then
 									RandomToken = CStr(Rnd())
@@ -208,6 +210,8 @@ Partial Public Class frmexpdata
 								End If
 								dtData = GetServiceData(strRetrySql, DbServer, DbUser, DbParams(0), strError, SqlEncryptFlag)
 							End If
+							' A retry that fails as well gives no table, so this row has nothing to copy.
+							If dtData Is Nothing Then Continue For
 							For intIndex As Integer = 0 To dtData.Rows.Count - 1
 								Dim strDate As String
 								If dtData.Rows.Count > 0 Then
@@ -277,10 +281,9 @@ Partial Public Class frmexpdata
 						' this is "C:\exp_BO\".
 						Dim strFilePathModified As String = Path.GetDirectoryName(CStr(TargetFile)) + "_BO\"
 						If CompressFlag = "" Then
-							' File.Copy without overwrite raises an IOException if the ".bakup"
-							' file already exists, so a second export to the same target fails
-							' here.
-							File.Copy(CStr(TargetFile), CStr(TargetFile & ".bakup"))
+							' File.Copy overwrites an existing ".bakup" file, so a second export
+							' to the same target replaces it.
+							File.Copy(CStr(TargetFile), CStr(TargetFile & ".bakup"), True)
 							FileSignWrite(CStr(TargetFile))
 							msg = "Data Exported Successfully in path = " + TableName + "" + TargetFile + ""
 						Else
@@ -383,8 +386,8 @@ Partial Public Class frmexpdata
 						Dim strCopyTo As String = strFilePathModified + "\" + CompressedData + "\" + CompressedData
 						File.Copy(strCopyFrom, strCopyTo, True)
 						XtraMessageBox.Show(Me, msg, "" + Text)
-						' From here on, failures are only logged, because the success message has
-						' already been shown.
+						' From here on, failures are logged and shown, because the success message
+						' has already been shown.
 						Try
 							strPath = strFilePathModified + "\" + CompressedData + "\"
 							Dim strBatchName As String = Replace(TableName, ".tab", "")
@@ -421,6 +424,7 @@ Partial Public Class frmexpdata
 							Dim blnEncrypted As Boolean = objArchive.AddToArchive(strArchivePath, strArchiveSource, CompressionLevel.Optimal, False)
 						Catch ex As Exception
 							Logger.WriteLog(LogCategory.Debug, "Error In Export Data At Export Compressed Files" + ex.Message + ex.StackTrace)
+							XtraMessageBox.Show(Me, ex.Message, "" + Text)
 						End Try
 					End If
 					RefreshExportGrid()
@@ -456,9 +460,9 @@ Partial Public Class frmexpdata
 								strTempFolder = Path.GetDirectoryName(CStr(TargetFile)) + "\" + strSearchName.Replace("", "")
 								strArchiveFile = Path.GetDirectoryName(CStr(TargetFile)) + "\" + strSearchName.Replace("", "") + ".laz"
 							End If
-							' Directory.Delete without the recursive flag raises an error if the
-							' old temp folder still holds files.
-							If Directory.Exists(strTempFolder) Then Directory.Delete(strTempFolder)
+							' The old temp folder is removed together with any files it still
+							' holds.
+							If Directory.Exists(strTempFolder) Then Directory.Delete(strTempFolder, True)
 							Dim objTempDirectory As DirectoryInfo = Directory.CreateDirectory(strTempFolder)
 							' Without a server export, the file is written into the temp folder,
 							' which is later archived and removed.
@@ -559,7 +563,7 @@ Partial Public Class frmexpdata
 								' The first seven characters of FtpServer are dropped to get the
 								' host, so the setting must carry a seven-character prefix before
 								' the host name.
-								Dim objSftp As New SftpClient(FtpServer.Substring(7), Convert.ToInt32(FtpPort), FtpUser.Trim, FtpPassword.Trim)
+								Using objSftp As New SftpClient(FtpServer.Substring(7), Convert.ToInt32(FtpPort), FtpUser.Trim, FtpPassword.Trim)
 								objSftp.Connect()
 								If UserSettings(16) = "ADMINISTRATOR" Then
 									Dim strListSql As String = ""
@@ -619,6 +623,7 @@ Partial Public Class frmexpdata
 										End If
 									Next
 								End If
+								End Using
 							Else
 								' The scan key is the first nine characters of the file key plus
 								' its last eight, so the key needs at least nine characters.
@@ -831,12 +836,14 @@ Partial Public Class frmexpdata
 									Dim strDocFolder As String = Path.GetDirectoryName(CStr(TargetFile)) + "\"
 									Dim strDocPath As String = strDocFolder + "\" + strDocNo + ""
 									If IsInsideFolder(strDocFolder, strDocPath) Then
-										' OpenOrCreate writes from the start of an existing file
-										' without truncating it. The branch below uses Create,
-										' which does truncate.
-										Dim fsDocument As FileStream = New FileStream(strDocPath, FileMode.OpenOrCreate, FileAccess.ReadWrite)
-										fsDocument.Write(bytDocument, 0, bytDocument.Length)
-										fsDocument.Close()
+										' Create truncates an existing file, as the branch below
+										' does.
+										Dim fsDocument As FileStream = New FileStream(strDocPath, FileMode.Create, FileAccess.ReadWrite)
+										Try
+											fsDocument.Write(bytDocument, 0, bytDocument.Length)
+										Finally
+											fsDocument.Close()
+										End Try
 										fsDocument = Nothing
 									End If
 								End If
@@ -985,7 +992,7 @@ Partial Public Class frmexpdata
 						.CheckPathExists = True
 						For Each objItem As Object In BarManagerExpData.Items
 							If Not (objItem.Item.Caption = "") Then
-								If objItem.Item = "" Then
+								If objItem.Item.Caption = "" Then
 									objItem.Visible = False
 								Else
 									objItem.Visible = True
