@@ -16,7 +16,6 @@ Partial Public Class frmexpdata
         str = str & "        " & "ReDim Preserve m_kel(" & dariNOP.Count & ") " & vbCrLf
         str = str & "        " & "ReDim Preserve m_kel(" & dariNOP.Count & ") " & vbCrLf
         str &= "        " & "Dim i As Integer" & vbCrLf
-        str &= "        " & "Dim i As Integer" & vbCrLf
         str = str & "        " & "ReDim Preserve m_tblKel(" & grVwMain.VisibleColumns.Count & ")" & vbCrLf
         str = str & "        " & "ReDim Preserve m_tblKel(" & grVwMain.VisibleColumns.Count & ")" & vbCrLf
         str &= "    " & "End Sub" & vbCrLf
