@@ -52,8 +52,9 @@ Partial Public Class frmexpdata
                         Dim tiv As DataView = New DataView
                         Dim cmd As DataTable = New DataTable
                         Dim tt As DataTable = New DataTable
-                        ti = TryCast(grConMain.DataSource, DataView).Table
                         tiv = TryCast(grConMain.DataSource, DataView)
+                        If tiv Is Nothing Then tiv = DirectCast(grConMain.DataSource, DataTable).DefaultView
+                        ti = tiv.Table
                         ' ToTable(True) keeps only distinct rows of the view's current filter and
                         ' columns. The Select then keeps rows whose BCA237 is an empty string.
                         cmd = tiv.ToTable(True)
@@ -83,7 +84,7 @@ Partial Public Class frmexpdata
                         End If
                     End If
                     If CallingForm = "frmdematdistinstruct" Or CallingForm = "frmdematdisswap" Or CallingForm = "frmexpmfholdingnew" Or CallingForm = "frmexpmfholdingadvance" Or CallingForm = "FrmClientScreen" Or CallingForm = "frmexpmisc" Or CallingForm = "frmexpclntdtls" Then
-                        Dim ex As DevExpress.XtraPrinting.XlsExportOptionsEx
+                        Dim ex As DevExpress.XtraPrinting.XlsxExportOptionsEx
                         If CallingForm = "frmdematdistinstruct" Then
                             ' The time uses dots because a colon is not allowed in a Windows file
                             ' name. hh is the 12-hour clock with no AM/PM marker.
@@ -104,8 +105,8 @@ Partial Public Class frmexpdata
                             ExportFileName = "Client_Details_" & Now.ToString("dd-MMM-yyyy hh.mm.ss") & ".csv"
                         End If
                         If CallingForm = "frmdematdisswap" Then
-                            ex = New DevExpress.XtraPrinting.XlsExportOptionsEx
-                            grVwMain.ExportToXls(ExportFolder & "\" & ExportFileName, ex)
+                            ex = New DevExpress.XtraPrinting.XlsxExportOptionsEx
+                            grVwMain.ExportToXlsx(ExportFolder & "\" & ExportFileName, ex)
                         ElseIf CallingForm = "frmexpclntdtls" Then
                             Dim ex12 As DevExpress.XtraPrinting.XlsExportOptionsEx = New DevExpress.XtraPrinting.XlsExportOptionsEx
                             ex12.AllowSortingAndFiltering = DefaultBoolean.False
@@ -114,8 +115,8 @@ Partial Public Class frmexpdata
                             ex12.ApplyFormattingToEntireColumn = DefaultBoolean.False
                             grVwMain.OptionsPrint.PrintVertLines = False
                             grVwMain.OptionsPrint.PrintHorzLines = False
-                            ' Hide the Select column only for the export. If ExportToXls throws,
-                            ' the Catch does not run the line that shows it again.
+                            ' Hide the Select column only for the export. It is shown again even
+                            ' if ExportToXls throws.
                             grVwMain.Columns("Select").Visible = False
                             ' The handler is attached to options created on this click, so
                             ' handlers do not pile up across exports.
@@ -123,10 +124,13 @@ Partial Public Class frmexpdata
                             ' Row count captured before the export, while the Select column is
                             ' hidden.
                             TotalRowCount = Val(grVwMain.RowCount)
-                            grVwMain.ExportToXls(ExportFolder & "\" & ExportFileName, ex12)
-                            grVwMain.Columns("Select").Visible = True
+                            Try
+                                grVwMain.ExportToXls(ExportFolder & "\" & ExportFileName, ex12)
+                            Finally
+                                grVwMain.Columns("Select").Visible = True
+                            End Try
                         Else
-                            grVwMain.ExportToXls(ExportFolder & "\" & ExportFileName)
+                            grVwMain.ExportToXlsx(ExportFolder & "\" & ExportFileName)
                         End If
                         XtraMessageBox.Show("File Exported Successfully", Me.Text)
                         With frmMenu
@@ -148,12 +152,14 @@ Partial Public Class frmexpdata
                         TargetFilePath = frmMenu.Cmdlg.FileName
                         ' File.Copy without overwrite throws if the target exists, so an existing
                         ' file is removed first.
-                        If IO.File.Exists(TargetFilePath) Then
-                            IO.File.Delete(TargetFilePath)
+                        If IO.Path.GetFullPath(TargetFilePath) <> IO.Path.GetFullPath(SourceFilePath) Then
+                            If IO.File.Exists(TargetFilePath) Then
+                                IO.File.Delete(TargetFilePath)
+                            End If
+                            ' The file in ExportFolder stays after the copy. The chosen location gets
+                            ' a second copy.
+                            System.IO.File.Copy(SourceFilePath, TargetFilePath)
                         End If
-                        ' The file in ExportFolder stays after the copy. The chosen location gets
-                        ' a second copy.
-                        System.IO.File.Copy(SourceFilePath, TargetFilePath)
                         ' Only these four forms run showGridValues after the copy. The others stop
                         ' once the file is saved.
                         If CallingForm = "frmexpmfholdingnew" Or CallingForm = "frmexpmfholdingadvance" Or CallingForm = "FrmClientScreen" Or CallingForm = "frmexpclntdtls" Then
@@ -207,7 +213,10 @@ Partial Public Class frmexpdata
                                 ' Check_indb returns True.
                                 If CallingForm = "frmCDSLBackOfficeMaster" Or CallingForm = "frmrmscreen" Or CallingForm = "frmexpFTInew" Then
                                     If HoldingExchange = "NSE" Then
-                                        If Check_indb() = True Then Exit Sub
+                                        If Check_indb() = True Then
+                                            PicEdit.Visible = False
+                                            Exit Sub
+                                        End If
                                     End If
                                 End If
                                 Dim thr As String = ""
