@@ -147,7 +147,7 @@ Partial Public Class frmexpdata
             ' queried.
             arrfoldersmoke = medccfolderasbestos.Split(",")
             arrfolderasbestos = medccfolderexpsurvey.Split(",")
-            arrfolderheavymetals = medthumasbestos.Split(",")
+            arrfolderheavymetals = medccfolderheavymetals.Split(",")
             For counter As Integer = 0 To arrfoldersmoke.Count - 1
                 ' Each list goes into its own argument slot of setcheckkradoc: 5th, 6th or
                 ' 7th. Moving an entry to another slot changes which folder kind is checked.
@@ -220,6 +220,7 @@ Partial Public Class frmexpdata
 
         Catch ex As Exception
             FillError(ex, Me)
+            checkexistingccf = True
         End Try
     End Function
 
