@@ -33,9 +33,14 @@ Inherits DevExpress.XtraEditors.XtraForm
         End If
         If System.IO.File.Exists(cs_pathxls) Then
             ' Copy does not overwrite, so an existing file of that name throws. This runs outside
-            ' the Try, so the error reaches the caller.
-            System.IO.File.Copy(cs_pathxls, cs_exp_folder & "\" & cs_filexls)
-            System.IO.File.Delete(cs_pathxls)
+            ' the main Try, so the error reaches the caller after the wait dialog is closed.
+            Try
+                System.IO.File.Copy(cs_pathxls, cs_exp_folder & "\" & cs_filexls)
+                System.IO.File.Delete(cs_pathxls)
+            Catch
+                cls_wait.Dispose()
+                Throw
+            End Try
         End If
         Try
             ' Without this option only the spreadsheet is moved and no documents are exported.
@@ -87,7 +92,7 @@ Inherits DevExpress.XtraEditors.XtraForm
                 Dim fs As FileStream
                 If item_fileplace = "pdf" Or item_fileplace = "jpeg" Then
                     ' Content saved as "jpeg.PDF" is later drawn by AddImage, not read as a PDF.
-                    fs = New FileStream(cs_exp_folder & "\" & cs_crdt_acctnbr & "\" & item_fileplace.ToString.Trim & "." & "PDF", FileMode.OpenOrCreate, FileAccess.ReadWrite)
+                    fs = New FileStream(cs_exp_folder & "\" & cs_crdt_acctnbr & "\" & item_fileplace.ToString.Trim & "." & "PDF", FileMode.Create, FileAccess.ReadWrite)
                     fs.Write(blob, 0, blob.Length)
                     fs.Close()
                     fs = Nothing
@@ -188,9 +193,18 @@ Inherits DevExpress.XtraEditors.XtraForm
                 Catch ex As Exception
                     strerrortext = strerrortext & " oh.. file" & asPdfPath & " IS LOCKED. plz close it. press ok on this message to continue."
                     lberrordeleting = True
+                    MsgBox(strerrortext)
                 End Try
 
             End If
+            ' Subfolders, such as ones made by unpacking, each get their own PDF beside them,
+            ' which is then merged with the other files of this folder.
+            Dim subfolders As String() = System.IO.Directory.GetDirectories(sFolderPath)
+            For Each subfolder As String In subfolders
+                Dim intpos As Integer = subfolder.LastIndexOf("\")
+                Dim S As String = subfolder.Substring(intpos + 1)
+                ProccessFolder(subfolder, lnholder, lckraentity)
+            Next
             numberpages = GetPageCount(sFolderPath)
             ' An empty folder produces no PDF. If an old PDF could not be deleted, this folder is
             ' skipped.
@@ -199,7 +213,8 @@ Inherits DevExpress.XtraEditors.XtraForm
 
                 Dim sFiles As String() = System.IO.Directory.GetFiles(sFolderPath)
                 Dim pdfdoc As iTextSharp.text.Document = New iTextSharp.text.Document
-                Dim PDFwrt As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(pdfdoc, New FileStream(asPdfPath, FileMode.Create))
+                Dim fsPdfOut As New FileStream(asPdfPath, FileMode.Create)
+                Dim PDFwrt As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(pdfdoc, fsPdfOut)
                 pdfdoc.Open()
 
                 ' Pages follow the sorted file names, so file naming decides page order.
@@ -235,6 +250,7 @@ Inherits DevExpress.XtraEditors.XtraForm
 
                     Catch ex As Exception
                         strerrortext = strerrortext & sfile & " gave error:" & ex.Message & " skipping to next file"
+                        ShowError(ex, Me)
                     End Try
                 Next
                 Try
@@ -243,19 +259,13 @@ Inherits DevExpress.XtraEditors.XtraForm
                 Catch ex As Exception
                     strerrortext = strerrortext & ex.Message & " skipping to next file"
                     Try
+                        fsPdfOut.Close()
                         File.Delete(asPdfPath)
                     Catch ex2 As Exception
 
                     End Try
                 End Try
             End If
-            ' Subfolders, such as ones made by unpacking, each get their own PDF beside them.
-            Dim subfolders As String() = System.IO.Directory.GetDirectories(sFolderPath)
-            For Each subfolder As String In subfolders
-                Dim intpos As Integer = subfolder.LastIndexOf("\")
-                Dim S As String = subfolder.Substring(intpos + 1)
-                ProccessFolder(subfolder, lnholder, lckraentity)
-            Next
         Catch ex As Exception
             ShowError(ex, Me)
         End Try
@@ -271,6 +281,7 @@ Inherits DevExpress.XtraEditors.XtraForm
                 oPDFReader = New iTextSharp.text.pdf.PdfReader(sInFilePath)
             Catch ex As Exception
                 Dim divide As MsgBoxResult = MsgBox(ex.Message & " lay hinh cua pdf tu file nay " & sInFilePath)
+                Exit Sub
             End Try
 
 
@@ -293,7 +304,7 @@ Inherits DevExpress.XtraEditors.XtraForm
                 iPageNo = iPageNo + 1
                 If ipagelist <> "" Then
                     If arrsplit.Count > 0 Then
-                        If Not (arrsplit.Contains(iPageNo)) Then
+                        If Not (arrsplit.Contains(CStr(iPageNo))) Then
                             Continue While
                         End If
                     End If
