@@ -63,9 +63,9 @@ Partial Public Class frmexpdata
                             If strpan = strText And strText <> Undefined Then
                                 If cnt >= 0 Then
                                     ' cnt counts rows in the order of the table copied from the
-                                    ' grid's DataView, and that count is used as the grid row
+                                    ' grid's DataView, and that count is mapped to the grid row
                                     ' handle.
-                                    grVwMain.SetRowCellValue(cnt, CHK, 1)
+                                    grVwMain.SetRowCellValue(grVwMain.GetRowHandle(cnt), CHK, 1)
                                 End If
                             End If
                             cnt += 1
@@ -187,19 +187,18 @@ Partial Public Class frmexpdata
         Dim waitDialog As DevExpress.Utils.WaitDialogForm
         waitDialog = New DevExpress.Utils.WaitDialogForm("Please wait...", "Generate kra docs ...")
 
+        Try
         Dim dsDocument As String = ""
         Dim objar As New Archive
         If Not Directory.Exists(lstrExportPath) Then
             Dim di As DirectoryInfo = Directory.CreateDirectory(lstrExportPath)
         End If
         If (File.Exists(lstrPath)) Then
-            ' File.Copy throws if the target already exists. This call sits outside the Try, so
-            ' the exception reaches the caller and the wait dialog stays open.
+            ' File.Copy throws if the target already exists. This call sits inside the Try, so
+            ' the Catch below disposes the wait dialog and reports the exception.
             File.Copy(lstrPath, lstrExportPath + "\" + lstrfilename)
             File.Delete(lstrPath)
         End If
-
-        Try
 
 
             Dim lstrCifno As String = ""
@@ -230,10 +229,10 @@ Partial Public Class frmexpdata
                     lstrdocument = dtDocs.Rows(lint)(Scanning).ToString.Trim
                     lstrdocumentname = plstrClientID + "_" + Replace(dtDocs.Rows(lint)(ScanDocName).ToString.Trim, Undefined, "")
                     Dim mByte As Byte() = CType(dtDocs.Rows(lint)(Blobfile), Byte())
-                    ' OpenOrCreate does not shorten an existing file. Each client folder is
+                    ' Create shortens an existing file. Each client folder is
                     ' deleted after it is compressed, so the next client starts with an empty
                     ' folder.
-                    Dim fstr As New FileStream(lstrExportPath + "\" + plstrClientID + "\" + lstrdocumentname, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+                    Dim fstr As New FileStream(lstrExportPath + "\" + plstrClientID + "\" + lstrdocumentname, FileMode.Create, FileAccess.ReadWrite)
                     fstr.Write(mByte, 0, mByte.Length)
                     fstr.Close()
                     fstr = Nothing
@@ -250,7 +249,7 @@ Partial Public Class frmexpdata
                             lstrdocument = dtDocs.Rows(lint)(Scanning).ToString.Trim
                             lstrdocumentname = plstrClientID + "_" + Replace(dtDocs.Rows(lint)(ScanDocName).ToString.Trim, Undefined, "")
                             Dim mByte As Byte() = CType(dtDocs.Rows(lint)(Blobfile), Byte())
-                            Dim fstr As New FileStream(lstrExportPath + "\" + plstrClientID + "\" + lstrdocumentname, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+                            Dim fstr As New FileStream(lstrExportPath + "\" + plstrClientID + "\" + lstrdocumentname, FileMode.Create, FileAccess.ReadWrite)
                             fstr.Write(mByte, 0, mByte.Length)
                             fstr.Close()
                             fstr = Nothing
