@@ -32,7 +32,7 @@ Partial Public Class frmexpdata
 		Dim sauthorisation As String = String.Concat("Basic ", "<api-credentials>")
 		Dim scontenttype As String = "application/x-www-form-urlencoded"
 		Dim xorgid As String = "<org-id>"
-		Dim xcreatedandTime As String = "20/01/2025_06:33:13"
+		Dim xcreatedandTime As String = Now.ToString("dd/MM/yyyy_HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 		Dim ssecurepath As String = "https://testeaadhaar.cvlkra.com/eaadhaar/eaadhaar/v1/clientMaintenance" '--- HTTPS ---'
 		Dim sstagingpath As String = "https://stagingkyc.cvlkra.com/eaadhaar/eaadhaar/v1/clientMaintenance"
 		Dim errorMessage As String = String.Empty
@@ -107,8 +107,9 @@ Partial Public Class frmexpdata
 					clientCodes = grVwMain.GetRowCellValue(i, "drpcode").ToString().Trim
 					cVoccode = c415e2793c145d0d8a110ddc5569cff9d.setexportAPIupload(bindclientdetails, 4, "", "", "", "", "", clientCodes, M_userID)
 					dtResultSet = GetDataTable(cVoccode, M_userID)
-					' With no rows, flagStatus and flagDesc keep the values from the previous
-					' client, because they are declared outside the loop.
+					' With no rows, flagStatus and flagDesc keep the values set here for this client.
+					flagStatus = 0
+					flagDesc = ""
 					If dtResultSet.Rows.Count > 0 Then
 						flagStatus = dtResultSet.Rows(0).Item("ccmaf_flag")
 						flagDesc = dtResultSet.Rows(0).Item("act_errordesc")
@@ -173,7 +174,7 @@ Partial Public Class frmexpdata
 		If c636026262ab3cf73217b7e3adaab3a51 = "All" Then
 			sql = "SELECT DISTINCT a.ccm_code, b.ccmac_code FROM (SELECT B.CCM_CCMCODE CCM_CODE FROM brimelin_client C, brimelin_ccmcodemst b WHERE c.ccm_ccmcode = b.ccm_ccmcode " + cc2d739d2c3e72c565185edd70a4a05aa + ") A, BRIMELIN_ccmaccount b WHERE a.ccm_code = b.CCM_CODE"
 		Else
-			sql = "(SELECT Distinct B.CCM_CODE ccm_code,A.CCMAC_CODE FROM brimelin_ccmaccount A,BRIMELIN_ccm B WHERE A.CCM_CodEID = B.CCM_CodEID AND NVL(A.CCMAccRefNo,0) = 0 " + cc2d739d2c3e72c565185edd70a4a05aa
+			sql = "(SELECT Distinct B.CCM_CODE ccm_code,A.CCMAC_CODE FROM brimelin_ccmaccount A,BRIMELIN_ccm B WHERE A.CCM_CodEID = B.CCM_CodEID AND NVL(A.CCMAccRefNo,0) = 0 " + cc2d739d2c3e72c565185edd70a4a05aa + ")"
 		End If
 		' For user 1, a random nonce is added as an SQL line comment and the query is encrypted.
 		' The log gets the plain text from before encryption.
@@ -184,8 +185,11 @@ Partial Public Class frmexpdata
 			sql = CCMService.Common.CommonCryptoEngine.EncryptSql(sql, "<sql-encryption-key>")
 		End If
 
-		' Rows(0) throws if the lookup returns no rows.
-		c26e02fe8bb8ae105042688067cac264d = GetDataTable(sql, M_userID).Rows(0)("ccm_code")
+		' The value is only taken when the lookup returns rows.
+		Dim dtCode As DataTable = GetDataTable(sql, M_userID)
+		If dtCode.Rows.Count > 0 Then
+			c26e02fe8bb8ae105042688067cac264d = dtCode.Rows(0)("ccm_code")
+		End If
 	End Sub
 	''' <summary>
 	''' The file name is the current date in yyyyMMdd form, and append is False, so a second export
