@@ -95,7 +95,7 @@ Partial Public Class frmexpdata
             End With
             ' This reads the row that ItemIndex = 0 selected, so it must stay after the lookup's
             ' data source and ItemIndex are set.
-            txtpcode = Me.ledpcode.EditValue.ToString()
+            txtpcode = Convert.ToString(Me.ledpcode.EditValue)
             Me.ddpDateFrom.DateTime = Date.Today
             Me.ddpDateTo.DateTime = Date.Today
 
