@@ -287,6 +287,7 @@ Partial Public Class frmexpdata
                         For index = 0 To .Columns.Count - 1
                             .Columns(index).OptionsColumn.AllowEdit = False
                         Next
+                        .Columns("REMARKS").OptionsColumn.AllowEdit = True
                 End Select
 
             End With
