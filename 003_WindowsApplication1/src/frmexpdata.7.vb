@@ -244,9 +244,9 @@ Partial Public Class frmexpdata
                 For Each _ctrl In BarManagerExpData.Items
                     If Not _ctrl.Name.Trim = "" Then
                         If _ctrl.Name = Constants.abc Or _ctrl.Name = Constants.Comma Then
-                            _ctrl.Visibility = True
+                            _ctrl.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
                         ElseIf _ctrl.Name = "WhenChecked" And strSearchOn <> "NACH END" Then
-                            _ctrl.Visibility = False
+                            _ctrl.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
                         End If
                     End If
                 Next
