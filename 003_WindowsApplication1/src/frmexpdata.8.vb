@@ -1,5 +1,7 @@
 Option Compare Text
 
+Imports System.Text.RegularExpressions
+
 Partial Public Class frmexpdata
     Inherits DevExpress.XtraEditors.XtraForm
 
@@ -7,12 +9,12 @@ Partial Public Class frmexpdata
     Public Function JsonStringToDataTable(jsonString As String) As DataTable
         Dim dt As New DataTable()
         'Remove the brackets []
-        Dim jsonRows = Split(jsonString.Replace("[", "").Replace("]", ""))
+        Dim jsonRows = Regex.Split(jsonString.Replace("[", "").Replace("]", ""), "}\s*,\s*{")
         Dim columnNamesList = New List(Of String)
         'Header: Get the column names
         For Each row In jsonRows
-            ' Split with no delimiter splits on spaces.
-            Dim jsonColumns = Split(row.Replace("{", "").Replace("}", ""))
+            ' Split the record into its comma-separated name value pairs.
+            Dim jsonColumns = Split(row.Replace("{", "").Replace("}", ""), ",")
             For Each column In jsonColumns
                 Try
                     Dim keyValue = column.IndexOf(":")
@@ -39,7 +41,7 @@ Partial Public Class frmexpdata
         'Populate the data table: add the data rows.
         For Each row In jsonRows
             'Remove the curly braces {}
-            Dim jsonColumns = Split(row.Replace("{", "").Replace("}", ""))
+            Dim jsonColumns = Split(row.Replace("{", "").Replace("}", ""), ",")
             Dim newRow As DataRow = dt.NewRow()
             ' A piece whose key has no column, or that has no colon, throws and is skipped by the
             ' empty Catch, so that value is lost.
