@@ -87,11 +87,11 @@ Partial Public Class frmexpdata
             ' method.
             grVwMain.OptionsBehavior.Editable = False
             WaitForm.Instance("Please wait...") = True
-            ' cboclientstatus and cmbDateCriteria must hold at least one character, because
-            ' Substring(0, 1) throws on an empty string. Unlike the stored-procedure case below,
-            ' this call has no fallback for an empty client status. The fourth-from-last argument
-            ' is ONE only for the combined "CCC&INDV" option.
-            Dim resmess As String = EnvConfigSection.ENV_OBJ.UploadtoKRAAPI(clientSttus, Me.CBranchCode, 0, ddpDateFrom.Text, ddpDateTo.Text, leucccategory.EditValue, "", dtKRAappdt.Text, chkSelectAll.CheckState, IIf(cmbckycoption.Text = "CCC&INDV", CCMService.Common.Constants.ONE, CCMService.Common.Constants.ZERO), cboclientstatus.Text.Trim().Substring(0, 1), cmbDateCriteria.Text.Substring(0, 1), lekraupdateFlag.EditValue, True, cmbckycoption.Text)
+            ' cmbDateCriteria must hold at least one character, because Substring(0, 1) throws on
+            ' an empty string. An empty client status is passed as an empty string, meaning all
+            ' statuses. The fourth-from-last argument is ONE only for the combined "CCC&INDV"
+            ' option.
+            Dim resmess As String = EnvConfigSection.ENV_OBJ.UploadtoKRAAPI(clientSttus, Me.CBranchCode, 0, ddpDateFrom.Text, ddpDateTo.Text, leucccategory.EditValue, "", dtKRAappdt.Text, chkSelectAll.CheckState, IIf(cmbckycoption.Text = "CCC&INDV", CCMService.Common.Constants.ONE, CCMService.Common.Constants.ZERO), If(cboclientstatus.Text.Trim() = "", String.Empty, cboclientstatus.Text.Trim().Substring(0, 1)), cmbDateCriteria.Text.Substring(0, 1), lekraupdateFlag.EditValue, True, cmbckycoption.Text)
             WaitForm.Instance("Please wait...") = False
             ' Or evaluates both sides, but comparing Nothing to a string in VB treats it as "" and
             ' does not throw. Under Option Compare Text, any casing of "NO Records" counts as no
@@ -484,9 +484,9 @@ Partial Public Class frmexpdata
                             Dim noRowsRes As DialogResult = XtraMessageBox.Show(CCMService.Common.Constants.NO_DATA_TO_EXPORT)
                         End If
                     Case CCMService.Common.Constants.EXP_KRA_MODIFY_CODE
-                        ' Row 0 must exist and its DP ID cell must not be null, because ToString
-                        ' on Nothing throws. A blank ID falls back to mdlGeneral.DefaultDpId.
-                        PCode = grVwMain.GetRowCellValue(0, CCMService.Common.Constants.COL_DP_ID).ToString().Trim()
+                        ' A missing row 0 or a null DP ID cell reads as blank. A blank ID falls
+                        ' back to mdlGeneral.DefaultDpId.
+                        PCode = Convert.ToString(grVwMain.GetRowCellValue(0, CCMService.Common.Constants.COL_DP_ID)).Trim()
                         If PCode = "" Then PCode = mdlGeneral.DefaultDpId
                         .Add(CCMService.Common.Constants.APPLICATION_TYPE)
                         .Add(CCMService.Common.Constants.MSG_BRANCH_CODE_LS & mdlGeneral.UserID)
