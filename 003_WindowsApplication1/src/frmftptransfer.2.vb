@@ -260,7 +260,7 @@ Public Class frmftptransfer
         Dim brresult As Boolean = False
         Dim Filesize As Long
         Dim filedetails As System.IO.FileInfo
-        Dim myFtpWebRequest As System.Net.FtpWebRequest
+        Dim myFtpWebRequest As System.Net.FtpWebRequest = Nothing
         Dim newStream As IO.Stream
 
         Try
@@ -301,6 +301,10 @@ Public Class frmftptransfer
         Catch ex As Exception
             Dim obj As Object = ex
             CatchOperations(obj, Me)
+            ' Aborting the request closes its open data stream and the FTP connection.
+            If myFtpWebRequest IsNot Nothing Then
+                myFtpWebRequest.Abort()
+            End If
         End Try
     End Function
 End Class
