@@ -308,12 +308,15 @@ Public Class frmftptransfer
                 Dim requestStream As System.IO.Stream = ftps.GetRequestStream()
                 ' GetRequestStream opens the connection and logs in with the credentials, so
                 ' connection and login errors surface on the line above and go to the Catch block.
-                requestStream.Write(chLocal, 0, chLocal.Length)
-                'tup stream
-                requestStream.Close()
-                ' The stream is closed before the result is set, so True is reported only after
-                ' the write has finished without an exception.
-                requestStream.Dispose()
+                Try
+                    requestStream.Write(chLocal, 0, chLocal.Length)
+                Finally
+                    'tup stream
+                    requestStream.Close()
+                    ' The stream is closed before the result is set, so True is reported only after
+                    ' the write has finished without an exception.
+                    requestStream.Dispose()
+                End Try
                 'memberikan hasil sukses
                 lResult = True
                 ' Assigning the function name sets the return value. This is the only place True
