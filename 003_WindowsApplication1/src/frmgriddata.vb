@@ -12,7 +12,7 @@ Public Class frmgriddata
     End Sub
 
     Private Sub frmgriddata_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Me.Close()
+
     End Sub
 
 End Class
