@@ -107,7 +107,7 @@ Partial Public Class frmidbiagentmast
                 ' 2147483648 gives 0.5.
                 mSecurity = CStr(CSng(BitConverter.ToUInt32(securityBytes, 0) / 4294967296.0))
 
-                mQry = mQry & " and a.REFFNO='" & mSecurity
+                mQry = mQry.Replace(" ORDER BY a.NAME", " and a.REFFNO='" & mSecurity & "' ORDER BY a.NAME")
                 Logger.WriteLog(LogCategory.InfoLog, "Dynamic Query Description " & mQry)
                 mQry = CommonCryptoEngine.EncryptSql(mQry, "<sql-encryption-key>")
                 Logger.WriteLog(LogCategory.InfoLog, "Encrypter Query " & mQry)
