@@ -42,6 +42,10 @@ Partial Public Class frmidbiagentmast
         End If
 
         dt = CommonDAL.GetDataTable(strSql, init.CCMServer, init.CCMDatabase, init.CCMConnection(0), strMessage, init.CCMDBMS)
+        If Not String.IsNullOrEmpty(strMessage) Then
+            MessageBox.Show(strMessage, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
 
         CommonFormDisplayFunctions.FillFormDisplay(dt, Me, True, Nothing, Nothing, False, True, False)
     End Sub
