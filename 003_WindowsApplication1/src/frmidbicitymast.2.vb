@@ -49,12 +49,11 @@ Public Class frmidbicitymast
     End Sub
 
     ''' <summary>
-    ''' KeyPreview lets Escape from any control reach this handler. mCucat is set to "R" before the
-    ''' refresh asks for confirmation.
+    ''' KeyPreview lets Escape from any control reach this handler. The refresh sets mCucat to "R"
+    ''' only after confirmation.
     ''' </summary>
     Private Sub frmNORBENOCityMast_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Escape) Then
-            mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -409,10 +408,9 @@ Public Class frmidbicitymast
             DNFillDisplay.Position = grVwNORBENOCityMaster.FocusedRowHandle
         ElseIf lcValidation = vbNo Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' The code box is unlocked only when the mode was "I". This must be read before mCucat
-            ' is overwritten on the next line.
+            ' The code box is unlocked only when the mode is "I". The mode is kept so the next save
+            ' still adds or edits.
             ctxtNORBENOCityCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf lcValidation = vbCancel Then
             ' Cancel drops the entry, reloads the list and reselects the focused row, or the first
             ' row.
@@ -671,10 +669,10 @@ Public Class frmidbicitymast
     Public Function Code_NoJunk(ByVal lcCode As String) As Boolean
         Dim ind As Integer
         For ind = 0 To lcCode.Length - 1
-            If Char.IsDigit(lcCode) Or Char.IsLetter(lcCode) Then
+            If Char.IsDigit(lcCode(ind)) Or Char.IsLetter(lcCode(ind)) Then
                 Code_NoJunk = False
             Else
-                Code_NoJunk = True
+                Return True
             End If
         Next
     End Function
