@@ -11,8 +11,8 @@ Public Class frmidbicitymast
     ''' </summary>
     Dim dtNORBENORegion As New DataTable
     ''' <summary>
-    ''' Mode letters used: "A" add, "E" edit, "D" delete, "V" after cancel, "Q" after a No or Cancel
-    ''' answer in Save. Field validators and the grid click guard act only on "A" and "E".
+    ''' Mode letters used: "A" add, "E" edit, "D" delete, "V" after cancel or a successful save, "Q"
+    ''' after a Cancel answer in Save. Field validators and the grid click guard act only on "A" and "E".
     ''' </summary>
     Dim lcMode As String
     Dim lobjCommonFun As New LDcommonFunctions
@@ -268,7 +268,7 @@ Public Class frmidbicitymast
         Dim pclcommonvalue As String
 
         pclcommoncode = "DELETE"
-        pclcommonvalue = "FinsUnit"
+        pclcommonvalue = "NorbenoCityDelete"
 
         If fgl_CheckRights(pclcommoncode, pclcommonvalue) = False Then
             Exit Sub
@@ -406,8 +406,23 @@ Public Class frmidbicitymast
         If Lcresponse = vbYes Then
             ' The Leave validators only warn and move focus back, so the same checks are repeated
             ' here before sending.
+            If ctxtNORBENOCityCode.Text.Trim = "" Then
+                DevExpress.XtraEditors.XtraMessageBox.Show("NORBENO City Code Cannot be Blank", APPLICATIONHEADER & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+            If ctxtNORBENOCityName.Text.Trim = "" Then
+                DevExpress.XtraEditors.XtraMessageBox.Show("NORBENO City Name Cannot be Blank", APPLICATIONHEADER & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+            If leNORBENORegionCode.Text.Trim = "" Then
+                DevExpress.XtraEditors.XtraMessageBox.Show("Region Code Cannot be Blank", APPLICATIONHEADER & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
             If Code_NoJunk(ctxtNORBENOCityCode.Text) = True Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("No special charaters allowed.", APPLICATIONHEADER & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+            If lcMode = "A" AndAlso CityCodeExist(ctxtNORBENOCityCode.Text) = 0 Then
                 Exit Sub
             End If
             ' The empty check must stay ahead of Substring(0, 1), which needs at least one
@@ -440,6 +455,7 @@ Public Class frmidbicitymast
                 DevExpress.XtraEditors.XtraMessageBox.Show(l_strupvn(0).Substring(2), APPLICATIONHEADER & Me.Text, MessageBoxButtons.OK)
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show(lcQueryMsg.Substring(2), APPLICATIONHEADER & Me.Text, MessageBoxButtons.OK)
+                lcMode = "V"
                 larrQuery.Clear()
                 fillGrid()
                 cal_datafill()
@@ -456,9 +472,8 @@ Public Class frmidbicitymast
         ElseIf Lcresponse = vbNo Then
             lobjCommonFun.LD_EnableChange(Me, True)
             ' On No the fields stay editable, and the code field stays editable only when adding.
-            ' With "Q" set, the Leave validators no longer run.
+            ' The mode is kept, so the Leave validators still run.
             ctxtNORBENOCityCode.Enabled = IIf(lcMode = "A", True, False)
-            lcMode = "Q"
         ElseIf Lcresponse = vbCancel Then
             lcMode = "Q"
             lobjCommonFun.LD_ClearControls(Me)
@@ -600,8 +615,8 @@ Public Class frmidbicitymast
                     DevExpress.XtraEditors.XtraMessageBox.Show("No special charaters allowed", APPLICATIONHEADER & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ctxtNORBENOCityCode.Focus()
                 Else
-                    ' CityCodeExist returns 0 when the code is already used, after showing MSG017,
-                    ' and -1 when it is free.
+                    ' CityCodeExist returns 0 when the code is already used or cannot be checked,
+                    ' after showing a message, and -1 when it is free.
                     If CityCodeExist(ctxtNORBENOCityCode.Text) = 0 Then
                         ctxtNORBENOCityCode.Focus()
                     End If
@@ -629,6 +644,11 @@ Public Class frmidbicitymast
             Logger.WriteLog(LogCategory.Debug, "Encrypted Query : " & lcQuery)
         End If
         ldtCompanyDetails = fgl_FillDataTable(lcQuery, GSPUVI_CONN, GSPUVI_CONN_STRING, GSPUVI_PROVIDER(0), lcWhereCondition, ENCRYPT_DECRYPT)
+        If lcWhereCondition.Trim.Substring(0, 2) <> Chr(2) + Chr(2) Then
+            DevExpress.XtraEditors.XtraMessageBox.Show(lcWhereCondition.Substring(2).Trim, APPLICATIONHEADER & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ctxtNORBENOCityCode.Focus()
+            Return 0
+        End If
 
         If ldtCompanyDetails.Rows.Count > 0 Then
             DevExpress.XtraEditors.XtraMessageBox.Show(MSG017, APPLICATIONHEADER & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -807,10 +827,10 @@ Public Class frmidbicitymast
     ''' </summary>
     Function Code_NoJunk(ByVal lcCode As String) As Boolean
         For i As Integer = 0 To lcCode.Length - 1
-            If Char.IsDigit(lcCode) = True Or Char.IsLetter(lcCode) = True Then
+            If Char.IsDigit(lcCode(i)) = True Or Char.IsLetter(lcCode(i)) = True Then
                 Code_NoJunk = False
             Else
-                Code_NoJunk = True
+                Return True
             End If
         Next
     End Function
