@@ -27,7 +27,6 @@ Partial Public Class frmidbidealermast
             ctxtNORBENOTeamLeaderName.Enabled = False
             ctxtFranchiseeName.Enabled = False
             ctxtNORBENOAgentname.Enabled = False
-            ctxtNORBENOAgentname.Enabled = True
             ' Paging is blocked during an edit so another record cannot replace the edited values.
             DNFillDisplay.Enabled = False
             ctxtDealerName.Focus()
