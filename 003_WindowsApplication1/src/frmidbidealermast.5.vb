@@ -115,7 +115,7 @@ Partial Public Class frmidbidealermast
             ' the tilde as separator, for example "PC_DEALERCODE~D001" from trimmed text.
             .Add("SP/IU_TBL_IDBIDEALERMAST")
 
-            .Add("PC_COMPANYCODE~" + Me.pc_FormStatus)
+            .Add("PC_COMPANYCODE~" + gs_companycode)
             .Add("PC_DEALERCODE~" + Me.ctxtDealerCode.Text.Trim)
             .Add("PC_DEALERNAME~" + Me.ctxtDealerName.Text.Trim)
             .Add("PC_BRANCHCODE~" + Me.leBranchCode.Text.Trim)
@@ -207,7 +207,6 @@ Partial Public Class frmidbidealermast
         Me.ctxtNORBENOTeamLeaderName.Enabled = False
         Me.ctxtFranchiseeName.Enabled = False
         Me.ctxtNORBENOAgentname.Enabled = False
-        Me.ctxtNORBENOAgentname.Enabled = True
 
         ' The navigator is disabled so the record being edited cannot change under the user.
         Me.DNFillDisplay.Enabled = False
