@@ -140,7 +140,6 @@ Partial Public Class frmidbidealermast
                 LdCommonFun.LD_EnableChange(Me, True)
 
                 Me.ctxtDealerCode.Enabled = IIf(LnAddEdit = EncStrings.Decode(135876), True, False)
-                LnAddEdit = EncStrings.Decode(1142767)
 
             Case MsgBoxResult.Cancel
                 LnAddEdit = EncStrings.Decode(1142767)
