@@ -35,7 +35,7 @@ Private Sub frmidbidsamast_frmDelete()
             .Add("icphonenumber¥I¥C¥" & ctxtPhonenumber.Text.Trim)
             .Add("icfaxnumber¥I¥C¥" & ctxtFaxnumber.Text.Trim)
             .Add("icmobilenumber¥I¥C¥" & ctxtMobileNumber.Text.Trim)
-            .Add("icsendsms¥I¥C¥" & IIf(chkSendSMS.Text.ToString = "0", "Y", "F"))
+            .Add("icsendsms¥I¥C¥" & IIf(chkSendSMS.Checked, "Y", "N"))
             .Add("iicemailaddress¥I¥C¥" & ctxtEmailID.Text.Trim)
             .Add("iccontactperson¥I¥C¥" & ctxtContactPerson.Text.Trim)
 
@@ -222,10 +222,9 @@ Private Sub frmidbidsamast_frmSave()
 
         Case vbNo
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' mCucat is read here before it is overwritten, so the code box reopens only when a
-            ' new record was being added.
+            ' mCucat is kept as it was, so the code box reopens only when a new record was being
+            ' added and the next save sends the same action.
             ctxtDSACode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ' Cancel discards the edits and returns the form to browsing from the first row.
         Case vbCancel
             mCucat = "X"
