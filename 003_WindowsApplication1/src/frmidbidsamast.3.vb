@@ -183,6 +183,7 @@ Partial Public Class frmidbidsamast
 
             ' An empty return means nothing was chosen, and the screen is left unchanged.
             If .pcBrowRetString = String.Empty Then
+                .Dispose()
                 Exit Sub
             Else
                 ' The chosen record is loaded first, and the navigator is then moved to the
@@ -190,6 +191,7 @@ Partial Public Class frmidbidsamast
                 FillDsafields(vFrmCommonBrowse.pcBrowRetString)
                 ''Assign the current record
                 DNFillDisplay.Position = .pnNetPosition
+                .Dispose()
                 vFrmCommonBrowse = Nothing
             End If
         End With
