@@ -47,16 +47,16 @@ Partial Public Class frmidbidsamast
                 arrList.Add("PHONENUMBER;" & ctxtPhonenumber.Text.Trim)
                 arrList.Add("FAXNUMBER;" & ctxtFaxnumber.Text.Trim)
                 arrList.Add("MOBILENUMBER;" & ctxtMobileNumber.Text.Trim)
-                ' The check box text "True" maps to Y, and any other value maps to N.
-                arrList.Add("SENDSMS;" & IIf(chkSendSMS.Text.ToString = "True", "Y", "N"))
+                ' A checked box maps to Y, and an unchecked box maps to N.
+                arrList.Add("SENDSMS;" & IIf(chkSendSMS.Checked, "Y", "N"))
                 arrList.Add("EMAILID;" & ctxtEmailID.Text.Trim)
                 arrList.Add("CONTACTPERSON;" & ctxtContactPerson.Text.Trim)
-                WaitForm.Instance("Completed", Nothing) = False
 
                 ' The reply is success only when it starts with "OK". Otherwise the text after the
                 ' first two characters of its first msgseperate segment is shown, and the form is
                 ' left as it was.
                 Dim sMsg As String = lc.WrapandQuit("LDSPDELETEDSAMAST", arrList, gconnection.sLogDBName, gconnection.roothPath, gconnection.sConnectionInfo(0), 1)
+                WaitForm.Instance("Completed", Nothing) = False
                 Dim ssrrList() As String = Split(sMsg, msgseperate, -1, CompareMethod.Text)
                 If sMsg.Substring(0, 2) <> "OK" Then
                     Dim dlgassign As DialogResult = XtraMessageBox.Show(ssrrList(0).Substring(2), strShowMessage & Me.Text, MessageBoxButtons.OK)
@@ -149,7 +149,7 @@ Partial Public Class frmidbidsamast
             sFlgToolBarClick = sCancel
             obLDCommon.LD_ClearControls(Me)
             obLDCommon.LD_EnableChange(Me, False)
-            ' Every bar item is enabled except one captioned "CANCELDELETE".
+            ' Every bar item is enabled, then the toolbar is set to its CANCELDELETE mode.
             For Each ay In brMainMenu.Items
                 If ay.Caption = "CANCELDELETE" Then
                     ay.Enabled = False
@@ -157,6 +157,7 @@ Partial Public Class frmidbidsamast
                     ay.Enabled = True
                 End If
             Next
+            objToolBar.LD_EnableDisableToolBar(brMainMenu, "CANCELDELETE")
 
             ' Pending edits are discarded by clearing the controls and reloading, then showing the
             ' first row if any exist.
