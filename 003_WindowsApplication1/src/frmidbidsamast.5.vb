@@ -159,6 +159,9 @@ Partial Public Class frmidbidsamast
             .SearchSQL = p_sSelect
             .SearchFiledsList = "CODE_N,DSA_NAME,ADDRESS1,ADDRESS2,ADDRESS3,CITY,STATE,PINCODE,PHONE_NO,FAX_NO,MOBILE_NO"
             Dim ret_val As DialogResult = .ShowDialog(Me)
+            If ret_val = Windows.Forms.DialogResult.Cancel Then
+                Exit Sub
+            End If
             ' The search result is split on gc_PubChrTilta, and its first field is the record code
             ' passed to LD_FillDisplay.
             Dim arrList() As String = Split(frmsearch.pcSearchRetString, gc_PubChrTilta, -1, CompareMethod.Text)
