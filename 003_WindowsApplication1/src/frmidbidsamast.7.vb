@@ -78,7 +78,7 @@ Partial Public Class frmidbidsamast
     End Sub
 
     Private Sub leBranchCode_LostFocus(sender As Object, e As System.EventArgs) Handles leBranchCode.LostFocus
-        ctxtBranchName.Text = leBranchCode.GetColumnValue("BM_BrnhNm")
+        ctxtBranchName.Text = leBranchCode.GetColumnValue("BRANCHDESCRIPTION")
         ctxtBranchName.Enabled = False
     End Sub
 
@@ -110,7 +110,7 @@ Partial Public Class frmidbidsamast
 
         If strGoPreOK = False Then
             If oid = CCMCONST.oidNew Or oid = CCMCONST.oidEdit Then
-                If IsNumeric2(ctxtPinCode.Text) = True Then
+                If ctxtPinCode.Text.Trim <> "" And IsNumeric2(ctxtPinCode.Text) = False Then
                     Dim diares As DialogResult = XtraMessageBox.Show("Please Enter Numeric Value", "Master Error - " + Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ctxtPinCode.Focus()
                 End If
