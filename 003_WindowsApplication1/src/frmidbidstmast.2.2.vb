@@ -141,9 +141,8 @@ Partial Public Class frmidbidstmast
             Me.ctxtRegionName.Text = Trim(dt(0).Item("CREGIONNAME").ToString)
             Me.leCityCode.Text = Trim(dt(0).Item("cCityCode").ToString)
             Me.ctxtCityDescription.Text = Trim(dt(0).Item("cCityname").ToString)
-            ' The city lookup is filled with the city name from the joined city master, the same
-            ' value as the description box.
-            Me.leCityMast.Text = Trim(dt(0).Item("cCityName").ToString)
+            ' The city lookup is filled with the record's own city field.
+            Me.leCityMast.Text = Trim(dt(0).Item("CCITY").ToString)
             Me.leBranchCode.Text = Trim(dt(0).Item("CSBRCODE").ToString)
             Me.ctxtBranchName.Text = Trim(dt(0).Item("CSBRNAME").ToString)
             Me.ctxtAddress1.Text = Trim(dt(0).Item("cAddress1").ToString)
@@ -221,7 +220,7 @@ Partial Public Class frmidbidstmast
     End Sub
 
     Private Sub frmidbidstmast_frmBrowse() Handles Me.frmBrowse
-        Dim mFrmCommonBrowse As New FrmCommonBrowse
+        Using mFrmCommonBrowse As New FrmCommonBrowse
         Dim lcquery As String = ""
         lcquery = ""
         ' The doubled quotes give quoted aliases, so the captions can hold spaces and hyphens.
@@ -238,7 +237,7 @@ Partial Public Class frmidbidstmast
 
         With mFrmCommonBrowse
             .pcBrowFormCap = "Browse : NORBENO-DST Master Details"
-            .pcColWidth = "100,200,100,100,100,200,200,200,100,100,100,150,150,150,30,150,150"
+            .pcColWidth = "100,200,100,100,100,200,200,200,100,100,100,150,150,150,150,30,150,150"
             .pcBrowQuery = lcquery
             .pcBrowseInputString = "cDstcode"
             .ShowDialog(Me)
@@ -252,6 +251,7 @@ Partial Public Class frmidbidstmast
             ' the record just shown.
             Me.DNFillDisplay.Position = .pnNetPosition
         End With
+        End Using
     End Sub
 
 End Class
