@@ -41,7 +41,7 @@ Partial Public Class frmidbidstmast
                     .Add("icphonenumber¥I¥C¥" & ctxtPhonenumber.Text.Trim)
                     .Add("icfaxnumber¥I¥C¥" & ctxtFaxnumber.Text.Trim)
                     .Add("icmobilenumber¥I¥C¥" & ctxtMobileNumber.Text.Trim)
-                    .Add("icsendsms¥I¥C¥" & IIf(CType(chkSendSMS, DevExpress.XtraEditors.BaseCheckEdit).Text.ToString = "0", "Y", "F"))
+                    .Add("icsendsms¥I¥C¥" & IIf(chkSendSMS.Checked, "Y", "N"))
                     .Add("icemailaddress¥I¥C¥" & ctxtEmailID.Text.Trim)
                     .Add("iccontactperson¥I¥C¥" & ctxtContactPerson.Text.Trim)
                     .Add("iccitycode¥I¥C¥" & leCityCode.Text.Trim)
