@@ -211,6 +211,7 @@ Partial Public Class frmidbidstmast
             Logger.WriteLog(LogCategory.Information, ExecField(38089) + lcBrowString)
         End If
 
+        Using lcBrowForm
         With lcBrowForm
             .pcBrowFormCap = ExecField(5014563)
             .pcColWidth = ExecField(5014628)
@@ -224,6 +225,7 @@ Partial Public Class frmidbidstmast
             ' selection.
             DNFillDisplay.Position = .pnNetPosition
         End With
+        End Using
     End Sub
 
 End Class
