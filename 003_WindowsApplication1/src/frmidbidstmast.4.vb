@@ -18,9 +18,9 @@ Partial Public Class frmidbidstmast
     Dim ChangeflagStatus As Boolean
 
     Private Sub btnAddNew_btnClick() Handles Me.btnAddNewClick
-        ' Adding is refused until the grid has been filled at least once, so an empty table only
+        ' Adding is refused until the grid has been filled at least once; an unfilled grid only
         ' shows the FillGridFirst message.
-        If dtFill.Rows.Count = 0 Then
+        If dtFill Is Nothing Then
             Dim dr As DialogResult = XtraMessageBox.Show(UserMessages.getMessage("FillGridFirst"), ProductName & Me.Text, MessageBoxButtons.OK)
             Exit Sub
         End If
