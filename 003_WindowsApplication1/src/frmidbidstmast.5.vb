@@ -85,7 +85,7 @@ Partial Public Class frmidbidstmast
                     ' The reply carries a two-character status prefix. The text after it, taken
                     ' from the first delimiter-separated part, is the message shown.
                     MyAryStr = Split(i, MyDelimeter)
-                    If i.Substring(0, 2) <> "A" Then
+                    If i.Substring(0, 1) <> "A" Then
                         XtraMessageBox.Show(MyAryStr(0).Substring(2), MsgDisplay & Me.Text, MessageBoxButtons.OK)
                     Else
                         Dim result As DialogResult = XtraMessageBox.Show(i.Substring(2), MsgDisplay & Me.Text, MessageBoxButtons.OK)
@@ -105,7 +105,7 @@ Partial Public Class frmidbidstmast
             ' The district code can be edited only in Add mode, so an existing record's key stays
             ' locked.
             ctxtDSTCode.Enabled = IIf(pcMode = "Add", True, False)
-            pcMode = "Modify"
+            pcMode = IIf(pcMode = "Add", "Add", "Modify")
         ElseIf Selection = vbCancel Then
             pcMode = "Modify"
             LDFunction.LD_ClearControls(Me)
