@@ -74,12 +74,17 @@ Partial Public Class frmidbidstmast
         ' With token generation on, the query is extended and encrypted before it runs.
         If ce_token_generate = "Y" Then
             _token = CStr(NextTokenValue())
-            lc_SQL = lc_SQL & (" or _token_ = '" & _token)
+            lc_SQL = lc_SQL & (" or _token_ = '" & _token & "' ")
             CCMService.Common.Logger.WriteLog(Category:=LogCategory.DebugInfo, Message:="lc_SQL " & lc_SQL)
             lc_SQL = CCMService.Common.CommonCryptoEngine.EncryptSql(SQL:=lc_SQL, salt:="SQL_SALT_PLACEHOLDER")
             CCMService.Common.Logger.WriteLog(Category:=LogCategory.DebugInfo, Message:="lc_SQL " & lc_SQL)
         End If
         mytable = f_FillTable(lc_SQL, ce_ConnectionStr, ce_DataSource, ce_DBParams(0), ls_Error, ce_token_generate)
+        If ls_Error <> "" OrElse mytable Is Nothing Then
+            Dim errDialog As DialogResult = XtraMessageBox.Show(ls_Error, "CCM" & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.ctxtDSTCode.Focus()
+            Return False
+        End If
         If mytable.Rows.Count > 0 Then
             Dim dialog As DialogResult = XtraMessageBox.Show("District Name Already Exists", "CCM" & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.ctxtDSTCode.Focus()
