@@ -45,7 +45,7 @@ Partial Public Class frmidbifranchiseemast
                 .Add("icphonenumber¥I¥C¥" + Me.ctxtPhonenumber.Text.Trim()) '+++ Pass Values to Procedure 
                 .Add("icfaxnumber¥I¥C¥" + Me.ctxtFaxnumber.Text.Trim()) '+++ Pass Values to Procedure 
                 .Add("icmobilenumber¥I¥C¥" + Me.ctxtMobileNumber.Text.Trim()) '+++ Pass Values to Procedure 
-                .Add("icsendsms¥I¥C¥" & IIf((Me.chkSendSMS.Text.ToString() = "0"), "Y", "F")) '+++ Pass Values to Procedure 
+                .Add("icsendsms¥I¥C¥" & IIf(Me.chkSendSMS.Checked = True, "Y", "N")) '+++ Pass Values to Procedure 
                 .Add("icemailaddress¥I¥C¥" + Me.ctxtEmailID.Text.Trim()) '+++ Pass Values to Procedure 
                 .Add("iccontactperson¥I¥C¥" + Me.ctxtContactPerson.Text.Trim()) '+++ Pass Values to Procedure 
 
@@ -270,10 +270,9 @@ Partial Public Class frmidbifranchiseemast
             Me.DNFillDisplay.Enabled = True
         ElseIf lcSaveResp = vbNo Then '+++ Value Assign After Getting User Confirmation 
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' This is read before mCucat is overwritten below. The code field stays editable only
+            ' mCucat keeps the pending mode. The code field stays editable only
             ' when the record being entered is new.
             Me.ctxtFranchiseeCode.Enabled = CType(IIf(mCucat = "I", True, False), Boolean)
-            mCucat = "X"
         ElseIf lcSaveResp = vbCancel Then '+++ Value Assign After Getting User Confirmation 
             ' Cancel drops the input and reloads the list. The first row is shown when one exists.
             mCucat = "X"
