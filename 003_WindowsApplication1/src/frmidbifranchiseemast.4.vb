@@ -99,10 +99,10 @@ Partial Public Class frmidbifranchiseemast
 
         ElseIf iResult = DialogResult.No Then
             cf.LD_EnableChange(Me, True)
-            ' This reads strFlag before the next line overwrites it, so the code field stays
+            ' The next line keeps add mode and otherwise sets update mode, so the code field stays
             ' editable only in add mode.
             ctxtFranchiseeCode.Enabled = IIf(Me.strFlag = CommonFlag.AddFlag, True, False)
-            Me.strFlag = CommonFlag.UpdateFlag
+            Me.strFlag = IIf(Me.strFlag = CommonFlag.AddFlag, CommonFlag.AddFlag, CommonFlag.UpdateFlag)
         ElseIf iResult = DialogResult.Cancel Then
             strFlag = CommonFlag.UpdateFlag
             cf.LD_ClearControls(Me)
