@@ -108,9 +108,9 @@ Partial Public Class frmidbifranchiseemast
         sSQL = sSQL & "select * from zensatro.ldcfranchisemaster where replace(CODE,'-','')"
         ' Single quotes are doubled, so a code like O'K stays inside the SQL literal.
         sSQL = sSQL & (" = replace('" & cFranchiseeCode.Trim.Replace("'", "''") & "','-','')")
-        If cEncryptString = "N" Then
+        If cEncryptString = "Y" Then
             gRandomValues = Rnd()
-            sSQL = sSQL & (" and '" & gRandomValues)
+            sSQL = sSQL & (" and '" & gRandomValues & "' = '" & gRandomValues & "'")
             Logger.WriteLog(LogCategory.Data, "SQL Syntax: " & sSQL)
             sSQL = CommonCryptoEngine.EncryptSql(sSQL, "SQL_ENCRYPTION_KEY")
             Logger.WriteLog(LogCategory.Data, "SQL after encryption : " & sSQL)
