@@ -49,12 +49,11 @@ Partial Public Class frmidbiicmsdstmast
             lcSqlString = lcSqlString & " tblidbiicmsdst.cEmployee as cEmployee from tblidbiicmsdst tblidbiicmsdst, "
             lcSqlString = lcSqlString & " tblidbiregion tblidbiregion,tblidbicity tblidbicity, tblidbisourcebr tblidbisourcebr, "
             lcSqlString = lcSqlString & " tblidbiteamleaderdst tblidbiteamleaderdst,tblidbiagentcatg tblidbiagentcatg "
-            ' These are inner joins, unlike the outer joins in Browse, so an agent whose region,
-            ' city, branch, team leader or category has no matching row returns no row here and
-            ' the form keeps its previous contents.
-            lcSqlString = lcSqlString & " Where tblidbiicmsdst.cRegioncode = tblidbiregion.cRegioncode and tblidbiicmsdst.cCitycode=tblidbicity.cCitycode "
-            lcSqlString = lcSqlString & " and tblidbiicmsdst.cBranchcode=tblidbisourcebr.cSbrcode and tblidbiicmsdst.cTeamleaderdstcode=tblidbiteamleaderdst.cTeamleaderdstcode "
-            lcSqlString = lcSqlString & " and tblidbiicmsdst.cAgentcatg=tblidbiagentcatg.cAgentcatgcode "
+            ' These are outer joins, as in Browse, so an agent whose region, city, branch, team
+            ' leader or category has no matching row still loads, with those names left empty.
+            lcSqlString = lcSqlString & " Where tblidbiicmsdst.cRegioncode = tblidbiregion.cRegioncode(+) and tblidbiicmsdst.cCitycode=tblidbicity.cCitycode(+) "
+            lcSqlString = lcSqlString & " and tblidbiicmsdst.cBranchcode=tblidbisourcebr.cSbrcode(+) and tblidbiicmsdst.cTeamleaderdstcode=tblidbiteamleaderdst.cTeamleaderdstcode(+) "
+            lcSqlString = lcSqlString & " and tblidbiicmsdst.cAgentcatg=tblidbiagentcatg.cAgentcatgcode(+) "
             ' The stored code is trimmed before comparing, so codes saved with padding still
             ' match, and single quotes are doubled so a typed quote stays inside the SQL literal.
             lcSqlString = lcSqlString & " and Trim(tblidbiicmsdst.cIcmsdstcode) = '" & Lcstr.Trim.Replace("'", "''") & "' "
