@@ -65,7 +65,7 @@ Partial Public Class frmidbiicmsdstmast
             Populate_leagentcategorycode()
             ' Shows the first row, which has the highest seller code because of the descending
             ' sort. Skipped when the query returns nothing.
-            If tmpDataTable.Rows.Count > 0 Then
+            If tmpDataTable IsNot Nothing AndAlso tmpDataTable.Rows.Count > 0 Then
                 Call DNFillDisplay_DoubleClick(tmpDataTable.Rows(0).Item(0).ToString)
             End If
             ' The form opens read-only.
