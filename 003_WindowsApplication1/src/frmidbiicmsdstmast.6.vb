@@ -144,7 +144,7 @@ Partial Public Class frmidbiicmsdstmast
     End Sub
 
     Private Sub frmidbiicmsdstmast_SearchRequested() Handles Me.SearchRequested
-        Dim pobjSearch As New frmCommonSearch
+        Using pobjSearch As New frmCommonSearch
         pobjSearch.pcSearchFormCap = ""
         Dim pcSQL As String = ""
         pcSQL += ""
@@ -172,6 +172,7 @@ Partial Public Class frmidbiicmsdstmast
             LDM_Fill_Data(pcRetValues(0))
             DNFillDisplay.Position = .pnNetPosition
         End With
+        End Using
     End Sub
 
     Private Sub frmidbiicmsdstmast_ButtonClick(ByVal sender As System.Object, _
