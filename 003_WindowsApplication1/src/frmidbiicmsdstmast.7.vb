@@ -144,7 +144,7 @@ Partial Public Class frmidbiicmsdstmast
             SQ_FROM & SQE_DRAROVAN_ICM_TS)
         ' Doubling single quotes keeps a code such as O'Neil inside the string literal. The code
         ' is trimmed here, so padded input matches the stored value.
-        strExistQuery = strExistQuery & (SQ_WHERE & SQE_DRAROVAN_ICM_PK & GT & c_StartChar & cICMSDSTCode.Trim.Replace("'", "''") & c_EndChar)
+        strExistQuery = strExistQuery & (SQ_WHERE & SQE_DRAROVAN_ICM_PK & " = " & c_StartChar & cICMSDSTCode.Trim.Replace("'", "''") & c_EndChar)
         ' Only Oracle queries get the random suffix and pass through EncryptSql. Other databases
         ' receive the plain text.
         If gstrDBName = gc_strDBName_Oracle Then
