@@ -79,29 +79,33 @@ Partial Public Class frmidbisourcebkbrmast
                 Logger.WriteLog(LogCategory.Debug, "Encrypted Query : " & lcSqlStatement)
             End If
             LcDsPopul = SQLHelper.ReturnDataTable(lcSqlStatement, SqlConn, LD_UserCode, LD_DbNames(0), lcErrMsg, DbConnectionDetails)
+            If lcErrMsg.Trim().Substring(0, 2) <> "00" Then
+                XtraMessageBox.Show(lcErrMsg.Substring(2).Trim(), "Error : " & Text, MessageBoxButtons.OK)
+                Exit Sub
+            End If
             ' When no row matches, the form keeps whatever it showed before.
             If LcDsPopul.Rows.Count() = 0 Then
                 Exit Sub
             End If
             ' Only the first row is used.
-            ctxtSbkbrCode.Text = Trim(LcDsPopul(0).Item("sbrk_code").ToString())
-            ctxtSbkbrname.Text = Trim(LcDsPopul(0).Item("sbrk_name").ToString())
-            leRegionCode.Text = LcDsPopul(0).Item("sbrk_rgncode").ToString()
-            ctxtRegionName.Text = Trim(LcDsPopul(0).Item("rgnm_name").ToString())
-            leCityCode.Text = LcDsPopul(0).Item("sbrk_citycode").ToString()
-            ctxtCityName.Text = Trim(LcDsPopul(0).Item("cim_city").ToString())
-            leBankCode.Text = LcDsPopul(0).Item("sbrk_bnkbrcode").ToString()
-            ctxtBankName.Text = Trim(LcDsPopul(0).Item("bnkm_name").ToString())
-            ctxtAddress1.Text = Trim(LcDsPopul(0).Item("sbrk_adr1").ToString())
-            ctxtAddress2.Text = Trim(LcDsPopul(0).Item("sbrk_adr2").ToString())
-            ctxtAddress3.Text = Trim(LcDsPopul(0).Item("sbrk_adr3").ToString())
-            ctxtPincode.Text = Trim(LcDsPopul(0).Item("sbrk_cim_pin").ToString())
-            leCityMast.Text = Trim(LcDsPopul(0).Item("sbrk_cim_city").ToString())
-            leStateMast.Text = Trim(LcDsPopul(0).Item("sbrk_statecode").ToString())
-            ctxtCountry.Text = Trim(LcDsPopul(0).Item("sbrk_cnt").ToString())
-            ctxtPhonenumber.Text = Trim(LcDsPopul(0).Item("sbrk_phone").ToString())
-            ctxtFaxNumber.Text = Trim(LcDsPopul(0).Item("sbrk_fax").ToString())
-            ctxtContactPerson.Text = Trim(LcDsPopul(0).Item("sbrk_cntprsn").ToString())
+            ctxtSbkbrCode.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_code").ToString())
+            ctxtSbkbrname.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_name").ToString())
+            leRegionCode.Text = LcDsPopul.Rows(0).Item("sbrk_rgncode").ToString()
+            ctxtRegionName.Text = Trim(LcDsPopul.Rows(0).Item("rgnm_name").ToString())
+            leCityCode.Text = LcDsPopul.Rows(0).Item("sbrk_citycode").ToString()
+            ctxtCityName.Text = Trim(LcDsPopul.Rows(0).Item("cim_city").ToString())
+            leBankCode.Text = LcDsPopul.Rows(0).Item("sbrk_bnkbrcode").ToString()
+            ctxtBankName.Text = Trim(LcDsPopul.Rows(0).Item("bnkm_name").ToString())
+            ctxtAddress1.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_adr1").ToString())
+            ctxtAddress2.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_adr2").ToString())
+            ctxtAddress3.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_adr3").ToString())
+            ctxtPincode.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_cim_pin").ToString())
+            leCityMast.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_cim_city").ToString())
+            leStateMast.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_statecode").ToString())
+            ctxtCountry.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_cnt").ToString())
+            ctxtPhonenumber.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_phone").ToString())
+            ctxtFaxNumber.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_fax").ToString())
+            ctxtContactPerson.Text = Trim(LcDsPopul.Rows(0).Item("sbrk_cntprsn").ToString())
 
         Catch ex As Exception
             SendToErrorLog(ex, Me)
