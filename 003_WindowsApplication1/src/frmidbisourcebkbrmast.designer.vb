@@ -360,7 +360,7 @@ Partial Class frmidbisourcebkbrmast
         Me.ctxtPincode.Properties.AutoHeight = False
         Me.ctxtPincode.Properties.Mask.EditMask = "[0-9]{6}"
         Me.ctxtPincode.Properties.Mask.IgnoreMaskBlank = False
-        Me.ctxtPincode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.ctxtPincode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ctxtPincode.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtPincode.Properties.MaxLength = 6
         Me.ctxtPincode.Size = New System.Drawing.Size(136, 23)
