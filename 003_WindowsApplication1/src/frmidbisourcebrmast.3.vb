@@ -42,7 +42,7 @@ Partial Public Class frmidbisourcebrmast
             ' match. A match at index 0 is ignored and the number stays 0.
             If Regex.IsMatch(ex.StackTrace, LD_GetQueryMaster(68461)) Then
                 If Val(Regex.Match(ex.StackTrace, LD_GetQueryMaster(68461)).Index) > 0 Then
-                    intProcCallLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, LD_GetQueryMaster(68461)).Index + 6)
+                    intProcCallLineNo = Val(Regex.Match(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, LD_GetQueryMaster(68461)).Index + 6), "\d+").Value)
                 End If
             End If
             Dim dlgResult = XtraMessageBox.Show(Me, LD_GetQueryMaster(67298) & ex.Message & LD_GetQueryMaster(1099061) & MethodBase.GetCurrentMethod().Name & LD_GetQueryMaster(67344) & intProcCallLineNo, LD_GetQueryMaster(3656295))
@@ -120,6 +120,7 @@ Partial Public Class frmidbisourcebrmast
             Dim result = XtraMessageBox.Show(Me, LD_GetQueryMaster(67298) & exp.Message & LD_GetQueryMaster(1099061) & MethodBase.GetCurrentMethod().Name & LD_GetQueryMaster(67344) & intProcCallLineNo, LD_GetQueryMaster(3656295))
 
         Finally
+            If drZoneData IsNot Nothing AndAlso Not drZoneData.IsClosed Then drZoneData.Close()
 
         End Try
     End Sub
@@ -212,8 +213,8 @@ Partial Public Class frmidbisourcebrmast
                     .Add(LD_GetQueryMaster(4986247) & ctxtContactPerson.Text.Trim)
                     .Add(LD_GetQueryMaster(4986288) & leCityCode.Text.Trim)
                 End With
-                WaitForm.Instance(LD_GetQueryMaster(1213146), Nothing) = False
                 strResult = CStr(LD_ExecuteProcedure(LD_GetQueryMaster(5048471), alParams, gc_strAppId, gc_strBrCode, intPkLanguageCode(0), 1))
+                WaitForm.Instance(LD_GetQueryMaster(1213146), Nothing) = False
                 strResultParts = Split(strResult, LD_GetQueryMaster(742841), -1, CompareMethod.Text)
                 ' The result starts with a two-character status. On failure the first split part,
                 ' minus the status, is shown, and the method leaves before refreshing or clearing.
