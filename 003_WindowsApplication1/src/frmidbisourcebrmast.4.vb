@@ -141,8 +141,8 @@ Partial Public Class frmidbisourcebrmast
                             .Add("pcContactPerson=" & ctxtContactPerson.Text.Trim)
                             .Add("pcCityCode=" & leCityCode.Text.Trim)
                         End With
-                        WaitForm.Instance("Processing", Nothing) = False
                         Dim s As String = UtilityM.FurtherProcess.cmnFurtherProcess("USP_INSERT_UPDATE_EO_ITSOURCE_BRANCH", Parameters, gConnectionType, gDatabaseType, gSqlDetails(0), 1)
+                        WaitForm.Instance("Processing", Nothing) = False
                         ' The procedure result is split on Chr(2). A two-character prefix of "S."
                         ' marks success; otherwise the first segment, minus its prefix, is the
                         ' message shown.
@@ -167,7 +167,7 @@ Partial Public Class frmidbisourcebrmast
                 ' Answering No returns to editing. The code box reopens only when the record was
                 ' being created.
                 ctxtSbrCode.Enabled = IIf(CurrentMode = "NEW", True, False)
-                CurrentMode = "EDIT"
+                If CurrentMode <> "NEW" Then CurrentMode = "EDIT"
             Case Windows.Forms.DialogResult.Cancel
                 ' Cancel drops the entered values and reloads the list, with the same steps as
                 ' starting a new record.
@@ -283,7 +283,7 @@ Partial Public Class frmidbisourcebrmast
         Dim cErr As String = ""
         Dim odr As OracleDataReader
         Dim cSqlStr = ""
-        cSqlStr = cSqlStr & "Select Sbr_code from idb_source_branch"
+        cSqlStr = cSqlStr & "Select Sbr_code from IDB_ITSOURCE_BRANCH"
         ' Single quotes are doubled so a code containing an apostrophe does not end the SQL
         ' literal early.
         cSqlStr = cSqlStr & " where Sbr_code='" & cSourceBranchCode.Trim.Replace("'", "''") & "'"
