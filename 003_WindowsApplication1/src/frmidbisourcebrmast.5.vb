@@ -219,7 +219,7 @@ Partial Public Class frmidbisourcebrmast
         Catch ex As Exception
             Dim m As Integer
             If Regex.IsMatch(ex.StackTrace, "\d+$") Then
-                If Val(Regex.Match(ex.StackTrace, "\d+$").Index) > 0 Then m = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "\d+$").Index + 6))
+                If Val(Regex.Match(ex.StackTrace, "\d+$").Index) > 0 Then m = CInt(Regex.Match(ex.StackTrace, "\d+$").Value)
             End If
             Dim opt As DialogResult = XtraMessageBox.Show(Me, "Error - " & ex.Message & vbCrLf & "Error in SUB<>" & System.Reflection.MethodBase.GetCurrentMethod().Name & "; Line - " & m, LDCon.FindLatestMessage)
         Finally
