@@ -261,7 +261,7 @@ Partial Class frmidbisourcebrmast
         Me.ctxtPinCode.Properties.AutoHeight = False
         Me.ctxtPinCode.Properties.Mask.EditMask = "[0-9]{6}"
         Me.ctxtPinCode.Properties.Mask.IgnoreMaskBlank = False
-        Me.ctxtPinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.ctxtPinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ctxtPinCode.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtPinCode.Properties.MaxLength = 6
         Me.ctxtPinCode.Size = New System.Drawing.Size(132, 23)
