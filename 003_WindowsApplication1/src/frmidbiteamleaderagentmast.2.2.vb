@@ -104,6 +104,7 @@ Partial Public Class frmidbiteamleaderagentmast
         Catch ex As Exception
             ' The line number is read from the stack trace text. If no ":line" marker is present,
             ' lnErrLine stays 0.
+            WaitForm.Instance("Loading...", Nothing) = False
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
                     lnErrLine = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
