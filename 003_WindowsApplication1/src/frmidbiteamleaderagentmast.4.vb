@@ -38,7 +38,7 @@ Partial Public Class frmidbiteamleaderagentmast
 
     Private Sub subDataDisplay(ByVal cTeamleadercode As String)
 
-        Dim drDatafield As OracleDataReader
+        Dim drDatafield As OracleDataReader = Nothing
         Dim cSQLStr As String
         Dim cQuery As String
         Dim intLineNo As Integer
@@ -146,7 +146,7 @@ Partial Public Class frmidbiteamleaderagentmast
             End If
             Dim Res As DialogResult = XtraMessageBox.Show(Me, "Error:" + ex.Message + ": at " + System.Reflection.MethodBase.GetCurrentMethod().Name + ", line : " + CType(intLineNo, String), "Error")
         Finally
-
+            If drDatafield IsNot Nothing AndAlso Not drDatafield.IsClosed Then drDatafield.Close()
         End Try
     End Sub
     ''' <summary>
@@ -191,7 +191,7 @@ Partial Public Class frmidbiteamleaderagentmast
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, "line ") Then
                 If Val(Regex.Match(ex.StackTrace, "line ").Index) > 0 Then
-                    intLineNo = CType(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line ").Index + 6), Integer)
+                    intLineNo = CInt(Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line ").Index + 5)))
                 End If
             End If
             Dim Res As DialogResult = XtraMessageBox.Show(Me, "Error:" + ex.Message + ": at " + System.Reflection.MethodBase.GetCurrentMethod().Name + ", line : " + CType(intLineNo, String), "Error")
