@@ -68,10 +68,12 @@ Partial Public Class frmidbiteamleaderagentmast
         ' An empty return string means nothing was picked, so the controls keep their current
         ' values.
         If ActiveBrowse.pcBrowRetString = String.Empty Then
+            ActiveBrowse.Dispose()
         Else
             FillControls(ActiveBrowse.pcBrowRetString)
             ' Moves the navigator to the picked row so later navigation continues from it.
             DNFillDisplay.Position = ActiveBrowse.pnNetPosition
+            ActiveBrowse.Dispose()
             ActiveBrowse = Nothing
         End If
     End Sub
@@ -117,7 +119,7 @@ Partial Public Class frmidbiteamleaderagentmast
             list.Add("Phonenumber~" & ctxtPhonenumber.Text.Trim)
             list.Add("Faxnumber~" & ctxtFaxnumber.Text.Trim)
             list.Add("Mobileno~" & ctxtMobileNumber.Text.Trim)
-            list.Add("chksendsms~" & chkSendSMS.Text.Trim)
+            list.Add("chksendsms~" & IIf(chkSendSMS.Checked, "Y", "N"))
             list.Add("EmailId~" & ctxtEmailID.Text.Trim)
             list.Add("contactperson~" & ctxtContactPerson.Text.Trim)
             list.Add("CITYcode~" & leCityCode.Text.Trim)
@@ -127,7 +129,7 @@ Partial Public Class frmidbiteamleaderagentmast
             list.Add("Branchname~" & ctxtBranchName.Text.Trim)
             list.Add("Accountnumber~" & ctxtAccountNumber.Text.Trim)
             list.Add("IFSCCODE~" & ctxtMICRCode.Text.Trim)
-            list.Add("Employee~" & chkEmployee.Text.Trim)
+            list.Add("Employee~" & IIf(chkEmployee.Checked, "Y", "N"))
 
             WaitForm.Instance("Querying Elixir...", Nothing) = False
 
