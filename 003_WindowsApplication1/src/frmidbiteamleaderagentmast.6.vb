@@ -121,11 +121,10 @@ Partial Public Class frmidbiteamleaderagentmast
                 End If
             Next
             Call LD_FormLoad()
-            If DsAgentMaster.HasErrors Then
+            If DsAgentMaster.Rows.Count > 0 Then
+                ' This needs at least one loaded row; Rows(0) fails on an empty table.
                 Call LD_FillAllControls(DsAgentMaster.Rows(0).Item(0).ToString)
             End If
-            ' This needs at least one loaded row; Rows(0) fails on an empty table.
-            Call LD_FillAllControls(DsAgentMaster.Rows(0).Item(0).ToString)
             DNFillDisplay.Enabled = True
         End If
     End Sub
@@ -198,7 +197,7 @@ Partial Public Class frmidbiteamleaderagentmast
             ' System_Info stays 0 when no "line N" text is found in the stack trace.
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "(?<=in\s|at\s)(.*:line\s[0-9]+)") Then
                 If (Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "(?<=in\s|at\s)(.*:line\s[0-9]+)").Index) > 0) Then
-                    System_Info = CInt(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "(?<=in\s|at\s)(.*:line\s[0-9]+)").Index + 6))
+                    System_Info = CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "(?<=:line\s)[0-9]+").Value)
                 End If
             End If
             Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error happened : " + ex.Message + " in the Module: " + System.Reflection.MethodBase.GetCurrentMethod().Name + " LineNo: " & System_Info, "Data Error")
