@@ -167,7 +167,6 @@ Partial Public Class frmidbiteamleaderdstmast
             ' Choosing No keeps the entries editable. The code field is unlocked only when adding,
             ' because an existing record's code is its key.
             Me.ctxtTeamleaderagentcode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf MsgResponse = vbCancel Then
             ' Cancel discards the entries and returns to viewing mode with the first saved record.
             mCucat = "X"
@@ -219,6 +218,7 @@ Partial Public Class frmidbiteamleaderdstmast
             ' The navigator is set to the found record's position, so Next and Prev continue from
             ' there.
             DNFillDisplay.Position = .pnNetPosition
+            .Dispose()
 
         End With
     End Sub
