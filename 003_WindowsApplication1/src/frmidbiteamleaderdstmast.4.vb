@@ -139,10 +139,10 @@ Partial Public Class frmidbiteamleaderdstmast
         ElseIf lnResponse = DialogResult.No Then
 
             lmcommonFunctions.LD_EnableChange(Me, True)
-            ' This must run before mcMode is set to Update on the next line. The code box stays
+            ' This reads mcMode before the next line may set it to Update. The code box stays
             ' editable only when the form was in insert mode.
             ctxtTeamleaderagentcode.Enabled = IIf(mcMode = API_Apmaster.Insert_intent, True, False)
-            mcMode = API_Apmaster.Update_intent
+            mcMode = IIf(mcMode = API_Apmaster.Insert_intent, API_Apmaster.Insert_intent, API_Apmaster.Update_intent)
 
         ElseIf lnResponse = DialogResult.Cancel Then
 
