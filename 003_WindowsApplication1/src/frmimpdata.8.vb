@@ -66,9 +66,8 @@ Partial Public Class frmImpData
             Dim MsgAns1 As DialogResult = XtraMessageBox.Show(Me, Trim(MsgAns), H1 & Text)
         End If
 
-        ' This tests GetName("2"), not xx, so for LD imports that use the GetName("4") prefix
-        ' the grid keeps its old data source.
-        If UCase(Mid(MsgAns, 1, 2)) = DPUserControl.GetName("2") Then
+        ' This tests xx, so LD imports that use the GetName("4") prefix also rebind the grid.
+        If UCase(Mid(MsgAns, 1, 2)) = xx Then
             ' Clearing the source and columns first lets the view build columns from the new
             ' table instead of keeping those of an earlier import.
             If ImpType = "Import Account" Or ImpType = "Import Ledger" Or ImpType = "Import Opening Balance" Or ImpType = "SELECT * FROM temp_err_report_Log  " Or ImpType = "Import Item" Or ImpType = "Import KRA" Or ImpType = "Import Petty Cash" Or ImpType = "Import VCR" Or ImpType = "Import GRN POC" Then
@@ -112,13 +111,13 @@ Partial Public Class frmImpData
             If chkCheck.Checked = True Then
 
                 Pos = InStr(4, MsgAns, "!~")
-                TRec = Val(Mid(MsgAns, Pos + 1))
+                TRec = Val(Mid(MsgAns, Pos + 2))
                 Pos1 = InStr(Pos + 1, MsgAns, "!~")
-                USrecno = Val(Mid(MsgAns, Pos1 + 1))
+                USrecno = Val(Mid(MsgAns, Pos1 + 2))
                 lblTRec.Text = Trim(TRec)
             Else
                 Pos = InStr(4, MsgAns, "!~")
-                USrecno = Val(Mid(MsgAns, Pos + 1))
+                USrecno = Val(Mid(MsgAns, Pos + 2))
 
             End If
             ''''''---- exception log and corrected file
@@ -140,7 +139,7 @@ Partial Public Class frmImpData
                 fdload.CheckFileExists = False
                 fdload.CheckPathExists = True
 
-                fdload.ShowDialog()
+                If fdload.ShowDialog() <> DialogResult.OK Then fdload.FileName = ""
                 ' Only the local reference is dropped. frmMenu.Cmdlg still holds the dialog
                 ' and its FileName, which is read next.
                 fdload = Nothing
@@ -161,7 +160,7 @@ Partial Public Class frmImpData
 
                     End If
 
-                    XtraMessageBox.Show(Me, "Error Log saved in " + tomail + " at " + FileLOut, H1 & Text)
+                    XtraMessageBox.Show(Me, "Error Log saved in " + Msgfileew + " at " + FileLOut, H1 & Text)
                 End If
             End If
 
@@ -191,6 +190,7 @@ Partial Public Class frmImpData
                         .Cmdlg.CheckPathExists = True
 
                         Dim dlgResult As DialogResult = .Cmdlg.ShowDialog()
+                        If dlgResult <> DialogResult.OK Then .Cmdlg.FileName = ""
                     End With
 
                     If (frmMenu.Cmdlg.FileName = "") Then
@@ -235,11 +235,11 @@ Partial Public Class frmImpData
 
             ChartBar.Visible = True
 
-            ' Points 0 and 1 both get TRec and point 2 gets 0. The KRA block below rewrites
-            ' all three points from the labels as total, success and failed.
+            ' Point 0 gets TRec, and points 1 and 2 get the success and failed labels. The KRA
+            ' block below rewrites all three points from the labels as total, success and failed.
             ChartBar.Series(0).Points(0).Values(0) = TRec
-            ChartBar.Series(0).Points(1).Values(0) = TRec
-            ChartBar.Series(0).Points(2).Values(0) = 0
+            ChartBar.Series(0).Points(1).Values(0) = CDbl(lblTSRecno.Text)
+            ChartBar.Series(0).Points(2).Values(0) = CDbl(lblTUSRecno.Text)
             ChartBar.RefreshData()
         End If
 
