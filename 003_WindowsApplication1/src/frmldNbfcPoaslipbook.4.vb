@@ -236,6 +236,8 @@ Partial Public Class frmldNbfcPoaslipbook
 
         Catch ex As Exception
             WriteLog(ex, Me)
+        Finally
+            frmSearch.Dispose()
         End Try
     End Sub
 
