@@ -61,6 +61,7 @@ Partial Public Class frmldNbfcPoaslipbook
                 ' focus goes back to the box so it can be corrected.
                 If strRecord <> "" Then
                     XtraMessageBox.Show("", Text)
+                    e.Cancel = True
                     ctxtBookNo.Focus()
                     Exit Sub
                 End If
