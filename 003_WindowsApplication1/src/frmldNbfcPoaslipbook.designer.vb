@@ -265,7 +265,7 @@ Partial Class frmldNbfcPoaslipbook
         Me.ctxtEntriesAllowed.Name = "ctxtEntriesAllowed"
         Me.ctxtEntriesAllowed.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ctxtEntriesAllowed.Properties.Appearance.Options.UseFont = True
-        Me.ctxtEntriesAllowed.Properties.Mask.EditMask = "(?<=\D)[+-]?\d*\.\d*(?=\D)"
+        Me.ctxtEntriesAllowed.Properties.Mask.EditMask = "d"
         Me.ctxtEntriesAllowed.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.ctxtEntriesAllowed.Properties.MaxLength = 2
         Me.ctxtEntriesAllowed.Size = New System.Drawing.Size(233, 22)
@@ -280,7 +280,7 @@ Partial Class frmldNbfcPoaslipbook
         Me.ctxtEndCheque.Name = "ctxtEndCheque"
         Me.ctxtEndCheque.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ctxtEndCheque.Properties.Appearance.Options.UseFont = True
-        Me.ctxtEndCheque.Properties.Mask.EditMask = "(?<=\D)[+-]?\d*\.\d*(?=\D)"
+        Me.ctxtEndCheque.Properties.Mask.EditMask = "d"
         Me.ctxtEndCheque.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.ctxtEndCheque.Properties.MaxLength = 10
         Me.ctxtEndCheque.Size = New System.Drawing.Size(233, 22)
@@ -295,7 +295,7 @@ Partial Class frmldNbfcPoaslipbook
         Me.ctxtStartCheque.Name = "ctxtStartCheque"
         Me.ctxtStartCheque.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ctxtStartCheque.Properties.Appearance.Options.UseFont = True
-        Me.ctxtStartCheque.Properties.Mask.EditMask = "(?<=\D)[+-]?\d*\.\d*(?=\D)"
+        Me.ctxtStartCheque.Properties.Mask.EditMask = "d"
         Me.ctxtStartCheque.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.ctxtStartCheque.Properties.MaxLength = 10
         Me.ctxtStartCheque.Size = New System.Drawing.Size(233, 22)
@@ -310,7 +310,7 @@ Partial Class frmldNbfcPoaslipbook
         Me.ctxtBookNo.Name = "ctxtBookNo"
         Me.ctxtBookNo.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ctxtBookNo.Properties.Appearance.Options.UseFont = True
-        Me.ctxtBookNo.Properties.Mask.EditMask = "(?<=\D)[+-]?\d*\.\d*(?=\D)"
+        Me.ctxtBookNo.Properties.Mask.EditMask = "d"
         Me.ctxtBookNo.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.ctxtBookNo.Properties.MaxLength = 10
         Me.ctxtBookNo.Size = New System.Drawing.Size(233, 22)
