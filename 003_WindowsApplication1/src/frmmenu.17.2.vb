@@ -119,6 +119,7 @@ Partial Public Class frmMenu
         ' disabling. A modal form cannot be an MDI child, which is why MdiParent is never set
         ' here.
         oExcel.ShowDialog(Me)
+        oExcel.Dispose()
     End Sub
 
     Private Sub mnuNSDLPOAmod_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
