@@ -81,7 +81,7 @@ Partial Class frmMenu
         frmpcdatacollectionentryrpt.MdiParent = Me
         frmpcdatacollectionentryrpt.pcImpExpOption = pcimportexportid.exportrgdpthirdparty
         frmpcdatacollectionentryrpt.Show()
-        mnuRgClResponse.Enabled = False
+        mnuRgDPThirdPartyExp.Enabled = False
     End Sub
     Private Sub mnuDalvezoSeriesBlock_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuDalvezoSeriesBlock.ItemClick
         If gstrACS = pcdisconnect Then
@@ -176,7 +176,7 @@ Partial Class frmMenu
         frmverify.MdiParent = Me
         frmverify.gcverifyoption = verifytransprofile
         frmverify.Show()
-        mnuutiUserlevelVerify.Enabled = False
+        mnuutiProfileVerify.Enabled = False
     End Sub
     Private Sub mnuUserProfileAudit_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuUserProfileAudit.ItemClick
         Dim gcmenuloader As New frmRptAll
