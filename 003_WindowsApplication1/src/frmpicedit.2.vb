@@ -79,17 +79,22 @@ Public Class frmpicedit
 
 #End Region
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
+        If Not IsNumeric(txtWidth.Text) OrElse Not IsNumeric(txtHight.Text) Then
+            MessageBox.Show("Enter a number for the width and the height.")
+            Exit Sub
+        End If
         Me.btnSave.Enabled = True
-        ' Every dot in the path gets the suffix, e.g. C:\scans\a.jpg becomes
-        ' C:\scans\a_resize.jpg, and a dot in a folder name changes too.
-        mcdestfile = mcsourcefile.Replace(".", "_resize.")
+        ' Every dot in the file name gets the suffix, e.g. C:\scans\a.jpg becomes
+        ' C:\scans\a_resize.jpg; folder names are kept as they are.
+        mcdestfile = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(mcsourcefile), System.IO.Path.GetFileName(mcsourcefile).Replace(".", "_resize."))
         ' Reading the source file each time means repeated Apply clicks resize the original, not
         ' the last result.
-        Dim img As Bitmap = New Bitmap(mcsourcefile)
+        Using img As Bitmap = New Bitmap(mcsourcefile)
 
         ' Both boxes must hold numbers above zero; the picture is stretched to exactly this size,
         ' so the aspect ratio is not kept.
         picEdit.Image = ResizeImage(img, CInt(txtWidth.Text), CInt(txtHight.Text))
+        End Using
         extension = System.IO.Path.GetExtension(mcdestfile)
         ' Option Compare Text makes these checks ignore case, so .JPG matches; any other extension
         ' gets TIFF data.
@@ -134,9 +139,12 @@ Public Class frmpicedit
 
                 cropX = e.X
                 cropY = e.Y
+                cropWidth = 0
+                cropHeight = 0
 
                 'assign the width, style, and color to the pen
 
+                If cropPen IsNot Nothing Then cropPen.Dispose()
                 cropPen = New Pen(cropPenColor, cropPenSize)
                 cropPen.DashStyle = DashStyle.DashDotDot
 
@@ -172,7 +180,9 @@ Public Class frmpicedit
                 cropHeight = e.Y - cropY
                 ' This is drawn on the control surface only, so the next Refresh erases it and the
                 ' image itself is untouched.
-                picEdit.CreateGraphics.DrawRectangle(cropPen, cropX, cropY, cropWidth, cropHeight)
+                Using gr As Graphics = picEdit.CreateGraphics
+                    gr.DrawRectangle(cropPen, cropX, cropY, cropWidth, cropHeight)
+                End Using
             End If
         Catch ex As Exception
             If Err.Number = 5 Then
@@ -204,28 +214,36 @@ Public Class frmpicedit
 
                 'create a temp bitmap and use it to draw the original image
 
-                Dim bitmapTemp As New Bitmap(picEdit.Image, picEdit.Image.Size.Width, picEdit.Image.Size.Height)
+                Using bitmapTemp As New Bitmap(picEdit.Image, picEdit.Image.Size.Width, picEdit.Image.Size.Height)
 
                 'create a bitmap and crop it with the temp bimap
 
+                If cropBitmap IsNot Nothing Then cropBitmap.Dispose()
                 cropBitmap = New Bitmap(cropWidth, cropHeight)
-                Dim g As Graphics = Graphics.FromImage(cropBitmap)
+                Using g As Graphics = Graphics.FromImage(cropBitmap)
                 g.InterpolationMode = InterpolationMode.HighQualityBicubic
                 g.PixelOffsetMode = PixelOffsetMode.HighQuality
                 g.CompositingQuality = CompositingQuality.HighQuality
                 ' Mouse positions are used as image pixels, which only lines up while the picture
                 ' sits top-left at its own size.
                 g.DrawImage(bitmapTemp, 0, 0, rCropArea, GraphicsUnit.Pixel)
+                End Using
+                End Using
 
                 'assign the new picture to our picbox
 
                 cropBitmap.Save(mcdestfile, Imaging.ImageFormat.Jpeg)
-                picEdit.Image = System.Drawing.Bitmap.FromFile(mcdestfile)
+                Dim oldImage As System.Drawing.Image = picEdit.Image
+                Using savedImage As System.Drawing.Image = System.Drawing.Image.FromFile(mcdestfile)
+                    picEdit.Image = New Bitmap(savedImage)
+                End Using
+                oldImage.Dispose()
                 Me.txtWidth.Text = picEdit.Image.Size.Width
                 Me.txtHight.Text = picEdit.Image.Size.Height
                 lblSize.Text = Math.Round(FileLen(mcdestfile) / 1000) & " " & "Kb"
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
         Catch ex As Exception
@@ -238,13 +256,13 @@ Public Class frmpicedit
 
     Private Sub BtnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReset.Click
         lblSize.Text = ""
-        btnSave.Enabled = True
+        btnSave.Enabled = False
         ' This goes back to the name without the _resize suffix; a name without it loads as it is.
         mcReset = mcsourcefile.Replace("_resize.", ".")
         picEdit.Image = System.Drawing.Bitmap.FromFile(mcReset)
         Me.txtWidth.Text = picEdit.Image.Size.Width
         Me.txtHight.Text = picEdit.Image.Size.Height
-        lblSize.Text = Math.Round(FileLen(mcsourcefile) / 1000) & " " & "Kb"
+        lblSize.Text = Math.Round(FileLen(mcReset) / 1000) & " " & "Kb"
 
         Dim checkdpi As Integer = picEdit.Image.HorizontalResolution
     End Sub
