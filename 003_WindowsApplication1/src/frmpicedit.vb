@@ -59,15 +59,21 @@ Public Class frmpicedit
     End Function
 
     Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click
+        Dim w, h As Integer
+        If Not Integer.TryParse(txtWidth.Text, w) OrElse Not Integer.TryParse(txtHight.Text, h) OrElse w < 1 OrElse h < 1 Then
+            MessageBox.Show("Please enter a whole number greater than zero for the width and height.")
+            Exit Sub
+        End If
         btnSave.Enabled = True
         ' For example, photo.jpg becomes photo_temp.jpg.
-        mcnewfile = mcsourcefile.Replace(".jpg", "_temp.jpg")
+        mcnewfile = Path.Combine(Path.GetDirectoryName(mcsourcefile), Path.GetFileNameWithoutExtension(mcsourcefile) & "_temp" & Path.GetExtension(mcsourcefile))
 
         ' Each resize starts from the source file, so earlier resizes and crops are not
         ' compounded.
-        Dim smallImage As New Bitmap(mcsourcefile)
-        ' Non-numeric text in the boxes throws when converted to Integer.
-        picEdit.Image = ResizeImage(smallImage, txtWidth.Text, txtHight.Text)
+        Using smallImage As New Bitmap(mcsourcefile)
+            ' The sizes were checked above as whole numbers greater than zero.
+            picEdit.Image = ResizeImage(smallImage, w, h)
+        End Using
 
         strfileExtn = Path.GetExtension(mcnewfile)
 
@@ -109,7 +115,10 @@ Public Class frmpicedit
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 oldXCur = e.X
                 oldYCur = e.Y
+                newXCur = 0
+                newYCur = 0
                 ' The outline is always DashDotDot, whatever cropDashStyle holds.
+                If cropPen IsNot Nothing Then cropPen.Dispose()
                 cropPen = New Pen(cropPenColor, cropPenSize)
                 cropPen.DashStyle = DashStyle.DashDotDot
                 Me.Cursor = System.Windows.Forms.Cursors.Cross
@@ -134,7 +143,9 @@ Public Class frmpicedit
                     ' cursor position.
                     newXCur = (e.X - oldXCur)
                     newYCur = (e.Y - oldYCur)
-                    picEdit.CreateGraphics.DrawRectangle(cropPen, oldXCur, oldYCur, newXCur, newYCur)
+                    Using gr As Graphics = picEdit.CreateGraphics
+                        gr.DrawRectangle(cropPen, oldXCur, oldYCur, newXCur, newYCur)
+                    End Using
                 End If
             End If
 
@@ -164,19 +175,23 @@ Public Class frmpicedit
                 ' being drawn unscaled at the top-left.
                 Dim crop As New Rectangle(oldXCur, oldYCur, newXCur, newYCur)
 
-                Dim b As New Bitmap(picEdit.Image, picEdit.Image.Size.Width, picEdit.Image.Size.Height)
-                im2Show = New Bitmap(newXCur, newYCur)
-                Dim g As Graphics = Graphics.FromImage(im2Show)
+                Using b As New Bitmap(picEdit.Image, picEdit.Image.Size.Width, picEdit.Image.Size.Height)
+                    im2Show = New Bitmap(newXCur, newYCur)
+                    Using g As Graphics = Graphics.FromImage(im2Show)
 
-                g.InterpolationMode = InterpolationMode.HighQualityBicubic
-                g.PixelOffsetMode = PixelOffsetMode.HighQuality
-                g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
-                g.DrawImage(b, 0, 0, crop, GraphicsUnit.Pixel)
+                        g.InterpolationMode = InterpolationMode.HighQualityBicubic
+                        g.PixelOffsetMode = PixelOffsetMode.HighQuality
+                        g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
+                        g.DrawImage(b, 0, 0, crop, GraphicsUnit.Pixel)
+                    End Using
+                End Using
                 ' Cropping needs mcnewfile, which only Resize sets. Before that, the save fails
                 ' and the catch ends the handler. The crop is always written as JPEG.
                 im2Show.Save(mcnewfile, System.Drawing.Imaging.ImageFormat.Jpeg)
 
-                picEdit.Image = Image.FromFile(mcnewfile)
+                Using loaded As Image = Image.FromFile(mcnewfile)
+                    picEdit.Image = New Bitmap(loaded)
+                End Using
                 txtWidth.Text = picEdit.Image.Size.Width
                 txtHight.Text = picEdit.Image.Size.Height
                 lblSize.Text = Math.Round(FileLen(mcnewfile) / 1000) & " KB"
@@ -191,7 +206,7 @@ Public Class frmpicedit
 
     Private Sub BtnReset_Click(sender As Object, e As EventArgs) Handles BtnReset.Click
         lblSize.Text = ""
-        btnSave.Enabled = True
+        btnSave.Enabled = False
         ' Maps a _temp.jpg source back to its .jpg name.
         mcimgfile = mcsourcefile.Replace("_temp.jpg", ".jpg")
         picEdit.Image = Image.FromFile(mcimgfile)
