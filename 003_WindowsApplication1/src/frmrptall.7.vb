@@ -352,7 +352,7 @@ Partial Public Class frmRptAll
                 End If
             End If
             pGrid()
-            If p_clsRpt.p_bRecordfound = False And p_bOldRptRecord = False Then
+            If If(pnMenuIndex = 21, p_ClsLetter.p_bRecordfound, p_clsRpt.p_bRecordfound) = False And p_bOldRptRecord = False Then
                 Dim iAnswer As DialogResult '21-07-2017
                 iAnswer = XtraMessageBox.Show("Record not found", "ZENSATRO") '21-07-2017
             End If
@@ -360,6 +360,7 @@ Partial Public Class frmRptAll
         Catch ex As Exception
             C__DBPrc(ex, Me)
         Finally
+            Me.Cursor = Cursors.Arrow
             p_datarpt1 = Nothing
         End Try
     End Sub
