@@ -53,7 +53,7 @@ Partial Public Class frmscansignatureNew
                             lcQuery += " WHERE TBLLDCLSIGNATURE.NCOMMONCLIENTNUMBER=" & grViewClient.GetRowCellValue(e.RowHandle, "NCOMMONCLIENTNUMBER")
                             dt = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
 
-                            If dt.Rows.Count > 0 Then
+                            If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
                                 If Not IsDBNull(dt.Rows(0).Item("PSCANNEDIMAGE")) Then
                                     Dim my_image() As Byte = CType(dt.Rows(0).Item("PSCANNEDIMAGE"), Byte())
                                     ' The stream stays open because an Image made by FromStream
@@ -76,7 +76,7 @@ Partial Public Class frmscansignatureNew
                             lcQuery += " WHERE TBLCDSLCLSIGNATURE.NCOMMONCLIENTNUMBER=" & grViewClient.GetRowCellValue(e.RowHandle, "NCOMMONCLIENTNUMBER")
                             dt = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
 
-                            If dt.Rows.Count > 0 Then
+                            If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
                                 If Not IsDBNull(dt.Rows(0).Item("PSCANNEDIMAGE")) Then
                                     Dim my_image() As Byte = CType(dt.Rows(0).Item("PSCANNEDIMAGE"), Byte())
                                     Dim my_ms As New MemoryStream(my_image)
@@ -97,7 +97,7 @@ Partial Public Class frmscansignatureNew
                             lcQuery += " WHERE TBLNSDLCLSIGNATURE.NCOMMONCLIENTNUMBER=" & grViewClient.GetRowCellValue(e.RowHandle, "NCOMMONCLIENTNUMBER")
                             dt = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
 
-                            If dt.Rows.Count > 0 Then
+                            If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
                                 If Not IsDBNull(dt.Rows(0).Item("PSCANNEDIMAGE")) Then
                                     Dim my_image() As Byte = CType(dt.Rows(0).Item("PSCANNEDIMAGE"), Byte())
                                     Dim my_ms As New MemoryStream(my_image)
