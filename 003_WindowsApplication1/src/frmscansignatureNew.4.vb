@@ -73,7 +73,7 @@ Partial Public Class frmscansignatureNew
                         query &= " Select ou_new.cn,ou_new.uid,ou_new.physicaldeliveryofficename,ou_new.title,ou_new.telephonenumber,ou_new.departmentnumber,ou_new.ou"
                         query &= " From mzd.ou_new"
                         query &= " Inner Join mzd.cln_clntrnsloc on trim(ou_new.uid)= trim(cln_clntrnsloc.SBU_USERID)"
-                        query &= " WHERE cln_clntrnsloc.clientid='" & Convert.ToString(grViewClient.GetRowCellValue(grViewClient.FocusedRowHandle, CCDepositNus.RelationshipID)).Replace("'", "''")
+                        query &= " WHERE cln_clntrnsloc.clientid='" & Convert.ToString(grViewClient.GetRowCellValue(grViewClient.FocusedRowHandle, CCDepositNus.RelationshipID)).Replace("'", "''") & "'"
 
                         If CommonDbEngine.sDBType = "sqlserver" Then
                             CommonDbEngine.sQuerySalt = CStr(Rnd())
