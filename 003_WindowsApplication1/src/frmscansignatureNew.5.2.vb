@@ -43,10 +43,11 @@ Partial Public Class frmscansignatureNew
             ' runs.
             If gcNsdlconnection = "Y" Then
                 If mcOptionSelectd = "NSDL" Then
-                    ' A missing folder only shows a warning and execution carries on, so saving
-                    ' the scan into it then fails into the Catch.
+                    ' A missing folder shows a warning and ends the click before anything is
+                    ' scanned.
                     If Not Directory.Exists(gcLocalOutPutFolder & "\Sign\NSDL\bo") Then
                         XtraMessageBox.Show("File Path Not Found : " & gcLocalOutPutFolder & "\Sign\NSDL\bo")
+                        Return
                     End If
                     lcQuery = "Select tblnsdlcldetails.CDPID from tblnsdlcldetails where "
                     lcQuery = lcQuery + "ncommonclientnumber='" & mnClnumber & "' "
@@ -83,16 +84,19 @@ Partial Public Class frmscansignatureNew
                     AxImgMain.Image = Nothing
                     ImgCl.Image = Nothing
                     If File.Exists(lcSignFilepath) Then
-                        ' Answering No keeps the existing file, and the scan still tries to save
-                        ' to the same path.
+                        ' Answering No keeps the existing file and ends the click.
                         If XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                             Kill(lcSignFilepath)
+                        Else
+                            Return
                         End If
                     End If
                     ' With CancelError False, cancelling the dialog returns Nothing rather than
-                    ' raising. The late-bound savefile call below then raises and ends in the
-                    ' Catch.
+                    ' raising, and the click then ends.
                     loimg = loCommonTypeDLG.ShowAcquireImage(WIA.WiaDeviceType.UnspecifiedDeviceType, WIA.WiaImageIntent.UnspecifiedIntent, WIA.WiaImageBias.MaximizeQuality, "{00000000-0000-0000-0000-000000000000}", False, True, False)
+                    If loimg Is Nothing Then
+                        Return
+                    End If
                     loimg.savefile(lcSignFilepath)
                     lcTime = Format(Now, "HHMMSS")
                     lcNsdlAuthFilePath = gcLocalOutPutFolder & "nsdlauth" & grViewClient.GetRowCellValue(grViewClient.FocusedRowHandle, "NCOMMONCLIENTNUMBER").ToString.Trim & ".csv"
@@ -188,9 +192,11 @@ Partial Public Class frmscansignatureNew
                         Return
                     End If
                     XtraMessageBox.Show(lcReturnvalue.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
-                    ' Image.FromFile keeps the file open until the image is disposed, so this
-                    ' signature file stays locked while it is shown.
-                    AxImgMain.Image = Image.FromFile(gcLocalOutPutFolder & "\Sign\NSDL\bo\" & mcSignFileName)
+                    ' Image.FromFile keeps the file open until the image is disposed, so a copy
+                    ' is shown and the loaded image is disposed at once.
+                    Using loSignImage As Image = Image.FromFile(gcLocalOutPutFolder & "\Sign\NSDL\bo\" & mcSignFileName)
+                        AxImgMain.Image = New Bitmap(loSignImage)
+                    End Using
                     If File.Exists(mcSignFileName) Then
                         Kill(mcSignFileName)
                     End If
