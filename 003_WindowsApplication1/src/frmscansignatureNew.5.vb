@@ -55,7 +55,7 @@ Partial Public Class frmscansignatureNew
                                 ' Trim treats a designation of only spaces as missing. In that
                                 ' case sACNam is cleared so the row does not keep Bank Designation
                                 ' without a signatory.
-                                If Trim(dtcheck.Rows(0)("Desgn")) <> "" Then
+                                If Trim(dtcheck.Rows(0)("Desgn").ToString()) <> "" Then
                                     grViewNSDlAuthSign.SetRowCellValue(grViewNSDlAuthSign.FocusedRowHandle, "sSignNam", dtcheck.Rows(0)("Desgn"))
                                 Else
                                     Dim result As DialogResult = XtraMessageBox.Show("Designation is not set, please set the Designation before moving to the next signature.", "Verification Documents - " & Me.Text)
@@ -77,7 +77,7 @@ Partial Public Class frmscansignatureNew
                         dtcheck = ClsCoreDal.getdttable(sqlstr, PublicMod.ConnStr, PublicMod.DbUser, PublicMod.DbServers(0), connstr, PublicMod.EncFlag)
                         If dtcheck IsNot Nothing Then
                             If dtcheck.Rows.Count > 0 Then
-                                If Trim(dtcheck.Rows(0)("Auth")) <> "" Then
+                                If Trim(dtcheck.Rows(0)("Auth").ToString()) <> "" Then
                                     grViewNSDlAuthSign.SetRowCellValue(grViewNSDlAuthSign.FocusedRowHandle, "sSignNam", dtcheck.Rows(0)("Auth"))
                                 Else
                                     Dim result As DialogResult = XtraMessageBox.Show("Authority is not set, please set the Authority before moving to the next signature.", "Verification Documents - " & Me.Text)
