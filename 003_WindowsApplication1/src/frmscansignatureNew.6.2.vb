@@ -65,7 +65,7 @@ Partial Public Class frmscansignatureNew
                                 ' The wait dialog is closed before any prompt. Dispose is called
                                 ' again further down on the same path.
                                 waitdialog.Dispose()
-                                If (XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " & Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then Kill(pcTargetFile)
+                                If (XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " & Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then Kill(pcTargetFile) Else Exit Sub
                             End If
                             waitdialog.Dispose()
                             File.Copy(mcSourceFile, mcTargetFile, True)
@@ -141,7 +141,9 @@ Partial Public Class frmscansignatureNew
                     If lcReturnStr.Substring(0, 2) <> "99" Then XtraMessageBox.Show(strarray1(0).Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK) : Exit Sub
                     XtraMessageBox.Show(lcReturnStr.Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK)
                     ' Image.FromFile keeps the file open for as long as the Image exists.
-                    AxImgMain.Image = Image.FromFile(lcFilePathSign)
+                    Using loImage As Image = Image.FromFile(lcFilePathSign)
+                        AxImgMain.Image = New Bitmap(loImage)
+                    End Using
                     ' mcSignFileName has no folder, so File.Exists and Kill resolve it against the
                     ' current working directory.
                     If File.Exists(mcSignFileName) Then Kill(mcSignFileName)
@@ -278,6 +280,8 @@ Partial Public Class frmscansignatureNew
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            waitdialog.Dispose()
         End Try
     End Sub
     ''' <summary>
