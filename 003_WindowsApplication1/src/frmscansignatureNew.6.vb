@@ -53,7 +53,7 @@ Partial Public Class frmscansignatureNew
                                 Logger.WriteLog(LogCategory.Developer, msg(38089) & cParams)
                             End If
                             dt = ConnectDB.GetDatatable(cParams, G_Constr, G_COMMAND_TYPE, G_PROVIDERS(0), cError, DBServerType)
-                            If dt.Rows.Count > 0 Then
+                            If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
                                 If Not (IsDBNull(dt.Rows(0)(msg(1852121)))) Then
                                     buffer = dt.Rows(0)(msg(1852121))
                                     Dim ms As New MemoryStream(buffer)
@@ -81,7 +81,7 @@ Partial Public Class frmscansignatureNew
                                 Logger.WriteLog(LogCategory.Developer, msg(38089) & cParams)
                             End If
                             dt = ConnectDB.GetDatatable(cParams, G_Constr, G_COMMAND_TYPE, G_PROVIDERS(0), cError, DBServerType)
-                            If dt.Rows.Count > 0 Then
+                            If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
                                 If Not (IsDBNull(dt.Rows(0)(msg(1852121)))) Then
                                     buffer = dt.Rows(0)(msg(1852121))
                                     Dim ms As New MemoryStream(buffer)
@@ -108,7 +108,7 @@ Partial Public Class frmscansignatureNew
                                 Logger.WriteLog(LogCategory.Developer, msg(38089) & cParams)
                             End If
                             dt = ConnectDB.GetDatatable(cParams, G_Constr, G_COMMAND_TYPE, G_PROVIDERS(0), cError, DBServerType)
-                            If dt.Rows.Count > 0 Then
+                            If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
                                 If Not (IsDBNull(dt.Rows(0)(msg(1852121)))) Then
                                     buffer = dt.Rows(0)(msg(1852121))
                                     Dim ms As New MemoryStream(buffer)
