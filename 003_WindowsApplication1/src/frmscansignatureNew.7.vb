@@ -94,6 +94,8 @@ Partial Public Class frmscansignatureNew
                         Dim tnypesan As DialogResult = XtraMessageBox.Show("Sudah Ada Signature, Buat Baru? ", "Info - " + Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                         If tnypesan = Windows.Forms.DialogResult.Yes Then
                             Kill(nonsppdfszscan)
+                        Else
+                            Exit Sub
                         End If
                     End If
                     ' With CancelError set to False, cancelling the scan dialog returns Nothing
@@ -129,6 +131,7 @@ Partial Public Class frmscansignatureNew
                     Next
                     strss.WriteLine("[END CERTIFICATE SIGNATURE]")
                     strss.Close()
+                    File.Copy(vgPth + "TTD/" + textfilez, fileTTD, True)
                     ' SADM users skip the size limit. 41000 bytes is slightly above 40 KB (40960).
                     ' On rejection, the scan and the text list already saved stay on disk.
                     If vgUserInfo(16) <> "SADM" Then
@@ -163,6 +166,7 @@ Partial Public Class frmscansignatureNew
                     If Not fUploadFile(vgPth, textfilez) Then
                         Exit Sub
                     End If
+                    File.Copy(nonsppdfszscan, vgPth + "sign/" + nonsppdfssigns, True)
                     If Not fUploadFile(vgPth, "sign/" + nonsppdfssigns) Then
                         Exit Sub
                     End If
@@ -187,9 +191,11 @@ Partial Public Class frmscansignatureNew
                     Else
                         Dim ttdRemote As DialogResult = XtraMessageBox.Show(serialID.Substring(2), "Info - " + Text, MessageBoxButtons.OK)
                     End If
-                    ' Image.FromFile keeps the file open until the image is disposed, so the
-                    ' displayed scan stays locked on disk while it is shown.
-                    AxImgMain.Image = Image.FromFile(vgPth + "TTD\" + nonsppdfssigns)
+                    ' The scan is copied into memory and the loaded file is disposed, so the
+                    ' displayed scan does not keep the file open on disk while it is shown.
+                    Using imgScan As Image = Image.FromFile(vgPth + "TTD\" + nonsppdfssigns)
+                        AxImgMain.Image = New Bitmap(imgScan)
+                    End Using
                     If System.IO.File.Exists(nonsppdfssigns) Then
                         Kill(nonsppdfssigns)
                     End If
@@ -292,7 +298,7 @@ Partial Public Class frmscansignatureNew
                             Kill(nonsppdfszscan)
                         End If
                     End If
-                    Dim dbscanFoto As Object = dp.ShowAcquireImage(DeviceType:=WIA.WiaDeviceType.UnspecifiedDeviceType, Intent:=WIA.WiaImageIntent.UnspecifiedIntent, Bias:=WIA.WiaImageBias.MaximizeQuality, FormatID:="{B96B3CAE-0728-11D3-9D7B-0000F81EF32E}", AlwaysSelectDevice:=False, UseCommonUI:=True, CancelError:=False)
+                    Dim dbscanFoto As Object = dp.ShowAcquireImage(DeviceType:=WIA.WiaDeviceType.UnspecifiedDeviceType, Intent:=WIA.WiaImageIntent.UnspecifiedIntent, Bias:=WIA.WiaImageBias.MaximizeQuality, FormatID:="{B96B3CAF-0728-11D3-9D7B-0000F81EF32E}", AlwaysSelectDevice:=False, UseCommonUI:=True, CancelError:=False)
                     dbscanFoto.SaveFile(nonsppdfszscan)
                     Dim ArrListFoto As New ArrayList
                     Dim serialFoto As String
