@@ -53,7 +53,7 @@ Partial Public Class frmscansignatureNew
                                 Kill(mvarFileName1)
                             End If
                         End If
-                        System.IO.File.Copy(FlePath, newfilename, True)
+                        System.IO.File.Copy(CStr(mvarFileName), CStr(mvarFileName1), True)
                 End Select
             Else
                 Exit Function
@@ -140,6 +140,7 @@ Partial Public Class frmscansignatureNew
                                              , "{00000000-0000-0000-0000-000000000000}", _
                                                                         False, True, False)
 
+            If imgOBJ Is Nothing Then Exit Function
             imgOBJ.SaveFile(svrPath)
             FilNam = Treename(svrPath)
 
