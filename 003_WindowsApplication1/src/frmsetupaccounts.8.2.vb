@@ -58,7 +58,7 @@ Partial Public Class frmSetupAccounts
             ElseIf ccontrol = "ctxtFax" Then
                 Help.ShowHelp(Me, Application.StartupPath & "\ZENSATRO.chm", HelpNavigator.TopicId, "2653")
             ElseIf ccontrol = "ctxtMobileNo" Then
-                Help.ShowHelp(Me, Application.StartupPath & "\ZENSATRO.chm", HelpNavigator.TopicId, "26454")
+                Help.ShowHelp(Me, Application.StartupPath & "\ZENSATRO.chm", HelpNavigator.TopicId, "2654")
             ElseIf ccontrol = "ctxtPager" Then
                 Help.ShowHelp(Me, Application.StartupPath & "\ZENSATRO.chm", HelpNavigator.TopicId, "2655")
             ElseIf ccontrol = "ctxtEmailID" Then
@@ -104,6 +104,7 @@ Partial Public Class frmSetupAccounts
             Dim LD As LDcommonFunctions = New LDcommonFunctions
             If (Not LD.LD_EmailCheck(ctxtEmailID.Text, False)) Then
                 XtraMessageBox.Show("Enter Correct Email-Id", "ZENSATRO -  Email validation", MessageBoxButtons.OK)
+                e.Cancel = True
                 ctxtEmailID.Focus()
                 LD = Nothing
                 Exit Sub
@@ -122,15 +123,14 @@ Partial Public Class frmSetupAccounts
 
         If ctxtgstnumber.Text.Trim() <> "" Then
             'First check for the blank value in GST Number
-            ' Then Check If the length is less than 15 or not
+            ' Then Check If the length is exactly 15 or not
 
 
-            If Me.ctxtgstnumber.Text.Length < 15 Then
+            If Me.ctxtgstnumber.Text.Trim().Length <> 15 Then
 
 
-                ' The blank test trims but this length test does not, so spaces count: 14
-                ' characters plus a trailing space give Length 15 and pass. Only values shorter
-                ' than 15 are rejected; longer ones are accepted.
+                ' Both tests trim, so padding spaces do not count. Any length other than 15 is
+                ' rejected.
                 XtraMessageBox.Show("GST Number should be 15 character", "ZENSATRO - ZENSATRO - Setup Accounts", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                 ctxtgstnumber.Focus()
                 Exit Sub
