@@ -60,6 +60,7 @@ Partial Public Class frmclmastinst
                         strstatus = objGeneral.getInstitutionalClientMast(gstrdownclient, 20, "", "", leldfirmname.EditValue.ToString().Trim(), ctxtLDowncode.Text.Trim(), "", "", "", "", "", "", "", gstrnewconnectiontype)
                         strquery = mobjclsvalidate.GetRecord(strstatus, gstrnewconnectiontype)
                         If strquery.Trim = "" Then
+                            e.Cancel = True
                             ctxtLDowncode.Focus()
                             Return
                         End If
@@ -159,6 +160,7 @@ Partial Public Class frmclmastinst
                     oVal = New clsValidate
                     strquery = oVal.GetRecord(strstatus, gstrnewconnectiontype)
                     If strquery.Trim = "" Then
+                        e.Cancel = True
                         ctxtLDTerminalID.Focus()
                         Return
 
