@@ -38,9 +38,8 @@ Partial Public Class frmclmastinst
             ' A Nothing EditValue throws here and ends in the Catch.
             If leldfirmname.EditValue.ToString.Trim = "" Then Exit Sub
             rowid = grvwextrabrokerage.FocusedRowHandle
-            ' Negative handles, such as the new item row, fall back to row 0, so the first row's
-            ' values are used.
-            If rowid < 0 Then rowid = 0
+            ' An invalid handle leaves the handler; a new-item row is read through its own handle.
+            If Not grvwextrabrokerage.IsValidRowHandle(rowid) Then Exit Sub
 
             If grvwextrabrokerage.GetRowCellValue(rowid, "scheme_cd").ToString.Trim = "" Then Exit Sub
 
