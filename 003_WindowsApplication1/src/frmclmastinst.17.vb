@@ -181,8 +181,8 @@ Partial Public Class frmclmastinst
             If grvwldjobbingbrokerage.DataSource Is Nothing Then Exit Sub
             If (leldfirmname.EditValue).ToString().Trim() = "" Then Exit Sub
             nwronloc = grvwldjobbingbrokerage.FocusedRowHandle
-            ' A negative handle is read as the first data row.
-            If nwronloc < 0 Then nwronloc = 0
+            ' An invalid handle leaves the handler; a new-item row is read through its own handle.
+            If Not grvwldjobbingbrokerage.IsValidRowHandle(nwronloc) Then Exit Sub
             If (grvwldjobbingbrokerage.GetRowCellValue(nwronloc, "vc_exchange")).ToString().Trim = "" Then Exit Sub
             If e.PrevFocusedColumn.FieldName = "VC_BROKERAGE_CODE" Then
                 ' Cancel clears copied, so the prompt does not appear again until copied is set
