@@ -167,6 +167,7 @@ Partial Public Class frmclmastinst
             Dim lcbrokcode As String = Convert.ToString(grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("VC_BROKERAGE_CODE")))
             Dim lofrm As New frmDisplayJobBrok(lcbrokcode)
             lofrm.ShowDialog(Me)
+            lofrm.Dispose()
             lofrm = Nothing
         End If
     End Sub
