@@ -67,6 +67,8 @@ Partial Public Class frmclmastinst
             End If
         Catch ex As Exception
             gBlnMotherErrHandler(ex, Nothing)
+        Finally
+            frmsearch.Dispose()
         End Try
     End Sub
 
@@ -90,6 +92,8 @@ Partial Public Class frmclmastinst
             End If
         Catch ex As Exception
             gBlnMotherErrHandler(ex, Nothing)
+        Finally
+            frmsearch.Dispose()
         End Try
     End Sub
 
@@ -113,6 +117,8 @@ Partial Public Class frmclmastinst
             End If
         Catch ex As Exception
             gBlnMotherErrHandler(ex, Nothing)
+        Finally
+            frmsearch.Dispose()
         End Try
     End Sub
 
@@ -316,6 +322,8 @@ Partial Public Class frmclmastinst
             End If
         Catch ex As Exception
             gBlnMotherErrHandler(ex, Nothing)
+        Finally
+            frmsearch.Dispose()
         End Try
     End Sub
 
