@@ -254,6 +254,8 @@ Partial Public Class frmclmastinst
             End If
         Catch ex As Exception
             CCMMsgBoxShow(ex, Nothing)
+        Finally
+            mcFrmCommonSearch.Dispose()
         End Try
     End Sub
 
