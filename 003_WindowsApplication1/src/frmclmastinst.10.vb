@@ -296,7 +296,7 @@ Partial Public Class frmclmastinst
 
             lddtsstr10 = "CLISG" + lddtsstr15
             lddtsstr9 = lddtsstr10
-            Dim Sw2 As New IO.StreamWriter(_InstDatafilespath & lddtsstr10, False, System.Text.Encoding.Default)
+            Using Sw2 As New IO.StreamWriter(_InstDatafilespath & lddtsstr10, False, System.Text.Encoding.Default)
 
             lddtsstr16 = ""
             lddtsstr17 = ""
@@ -343,11 +343,12 @@ Partial Public Class frmclmastinst
             End With
             Sw2.WriteLine("<EOF>")
             Sw2.Close()
+            End Using
 
             '*** Product Information
             lddtsstr5 = "CLIPR" & lddtsstr15
             lddtsstr6 = lddtsstr5
-            Dim Sw1 As New IO.StreamWriter(_InstDatafilespath & lddtsstr5, False, System.Text.Encoding.Default)
+            Using Sw1 As New IO.StreamWriter(_InstDatafilespath & lddtsstr5, False, System.Text.Encoding.Default)
             grvwldproductinformation.CloseEditor()
             grvwldproductinformation.ValidateEditor()
 
@@ -374,6 +375,7 @@ Partial Public Class frmclmastinst
             End With
             Sw1.WriteLine("<EOF>")
             Sw1.Close()
+            End Using
 
             lddtsstr2 = "CLIJO" + lddtsstr15
             lddtsstr7 = lddtsstr2
@@ -384,7 +386,7 @@ Partial Public Class frmclmastinst
                 Exit Sub
             End If
 
-            Dim Sw3 As New IO.StreamWriter(_InstDatafilespath & lddtsstr2, False, System.Text.Encoding.Default)
+            Using Sw3 As New IO.StreamWriter(_InstDatafilespath & lddtsstr2, False, System.Text.Encoding.Default)
             grvwldjobbingbrokerage.CloseEditor()
             Dim isValidjobbingbrokerage As Boolean = grvwldjobbingbrokerage.ValidateEditor()
 
@@ -411,6 +413,7 @@ Partial Public Class frmclmastinst
             End With
             Sw3.WriteLine("<EOFF>")
             Sw3.Close()
+            End Using
 
 
             lddtsstr11 = "CLITO" + lddtsstr15
@@ -420,7 +423,7 @@ Partial Public Class frmclmastinst
                 Exit Sub
             End If
 
-            Dim Sw4 As New IO.StreamWriter(_InstDatafilespath & lddtsstr11, False, System.Text.Encoding.Default)
+            Using Sw4 As New IO.StreamWriter(_InstDatafilespath & lddtsstr11, False, System.Text.Encoding.Default)
             grvwldturnoverbrokerage.CloseEditor()
             Dim isValidturnoverbrokerage As Boolean = grvwldturnoverbrokerage.ValidateEditor()
 
@@ -444,6 +447,7 @@ Partial Public Class frmclmastinst
             End With
             Sw4.WriteLine("<EOFF>")
             Sw4.Close()
+            End Using
 
             lddtsstr3 = "CLIEX" + lddtsstr15
             lddtsstr8 = lddtsstr3
@@ -452,7 +456,7 @@ Partial Public Class frmclmastinst
                 Exit Sub
             End If
 
-            Dim Sw5 As New IO.StreamWriter(_InstDatafilespath & lddtsstr3, False, System.Text.Encoding.Default)
+            Using Sw5 As New IO.StreamWriter(_InstDatafilespath & lddtsstr3, False, System.Text.Encoding.Default)
             grvwextrabrokerage.CloseEditor()
             Dim isValidextrabrokerage As Boolean = grvwextrabrokerage.ValidateEditor()
 
@@ -484,6 +488,7 @@ Partial Public Class frmclmastinst
 
             Sw5.WriteLine("<EOFF>")
             Sw5.Close()
+            End Using
 
             lddtsstr4 = ""
             ' The module mode is passed to the server as IFILE11, so it must be one of these two
