@@ -120,4 +120,24 @@ Partial Public Class ClientModificationTests
                 Assert.True(IO.File.Exists(IO.Path.Combine(folder, "CLINF" & Format(Now, "ddMMyyyy"))))
             End Sub)
     End Sub
+
+    ''' <summary>An Export that stops on a lookup left empty closes the master file it had opened, so the Export
+    ''' that follows, with the lookups chosen, writes the client's master line into it.</summary>
+    <Fact>
+    Public Sub InstitutionalClientMasterExportsAgainAfterAnExportThatStopped()
+        WithInstitutionalClientMaster(
+            Sub(screen, itemEnabled)
+                Dim field = Function(name As String) screen.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(screen)
+                Dim items = ToolbarOf(screen).Items.Cast(Of DevExpress.XtraBars.BarItem)
+                LoginTests.Answering(Sub() items.Single(Function(i) i.Name = "Edit").PerformClick())
+                CType(field("ctxtClientCode"), DevExpress.XtraEditors.TextEdit).Text = "INSTM2"
+                Dim master = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "InstClientExport", "CLMST" & Format(Now, "ddMMyyyy"))
+                Assert.Contains(LoginTests.Answering(Sub() items.Single(Function(i) i.Name = "Export").PerformClick()), Function(caption) caption.Contains("Application Error"))
+                For Each choice In {"leldfirmname=1", "leGenprefix=M/S", "leGencorrestate=MAHARASHTRA", "leGenpermstate=MAHARASHTRA", "leGencorrecountry=INDIA", "leGenpermcountry=INDIA", "leservicestate=MAHARASHTRA", "lelduccclientcategory=CORPORATE"}
+                    CType(field(choice.Split("="c)(0)), DevExpress.XtraEditors.LookUpEdit).EditValue = choice.Split("="c)(1)
+                Next
+                LoginTests.Answering(Sub() items.Single(Function(i) i.Name = "Export").PerformClick())
+                Assert.StartsWith("INSTM2|", IO.File.ReadAllText(master))
+            End Sub)
+    End Sub
 End Class
