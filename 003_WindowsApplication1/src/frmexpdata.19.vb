@@ -179,6 +179,7 @@ Partial Public Class frmexpdata
                             istoosmall = True
                         Else
                             Dim xsr = XtraMessageBox.Show(ex.Message, Me.Text)
+                            Exit Function
                         End If
                     End Try
 
@@ -232,8 +233,8 @@ Partial Public Class frmexpdata
                                     ds.ReadXml(xtr)
                                     dt.Merge(ds.Tables(0), True, MissingSchemaAction.Add)
                                 Else
+                                    ele = kraweb1.ReqStatusDownload(resPonse)
                                     Try
-                                        ele = kraweb1.ReqStatusDownload(resPonse)
                                         ds = XmlHelper.XElementToDataSet(ele, "CVLRSDResponse")
                                         dt.Merge(ds.Tables(0), True, MissingSchemaAction.Add)
                                     Catch ex As Exception
@@ -256,8 +257,8 @@ Partial Public Class frmexpdata
                                     ds.ReadXml(xtr)
                                     dt.Merge(ds.Tables(0), True, MissingSchemaAction.Add)
                                 Else
+                                    ele = kraweb1.ValidateKYC(resPonse)
                                     Try
-                                        ele = kraweb1.ValidateKYC(resPonse)
                                         ds = XmlHelper.XElementToDataSet(ele, "CVLResponse/CVLValidInquiryResponse")
                                         dt.Merge(ds.Tables(0), True, MissingSchemaAction.Add)
                                     Catch ex As Exception
