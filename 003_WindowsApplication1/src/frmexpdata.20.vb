@@ -87,7 +87,7 @@ Partial Public Class frmexpdata
 
             Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
 
-            Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls Or System.Net.SecurityProtocolType.Tls11 Or System.Net.SecurityProtocolType.Tls12
+            Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
             Net.ServicePointManager.Expect100Continue = True
 
             If msg = getMsg(1928519) Then
@@ -216,6 +216,7 @@ Partial Public Class frmexpdata
                         chkcyber = True
                     Else
                         XtraMessageBox.Show(ex.Message, Me.Text)
+                        Exit Function
                     End If
                 End Try
 
@@ -299,7 +300,7 @@ Partial Public Class frmexpdata
                                 drek1.EndEdit()
                             End If
 
-                            mcode = dt1.Rows(k).Item(getMsg(1947226))
+                            mcode = dt1.Rows(k).Item(getMsg(1947226)).ToString
                             If mcode.Trim <> String.Empty Then
                                 Dim mpan1 As String = dt1.Rows(k).Item(getMsg(1947153)).ToString.Trim
                                 mstr = objexport.setexportAPIupload(gCompanyid, 3, "", mcode, "", "", mpan1, "", gencrpwd)
