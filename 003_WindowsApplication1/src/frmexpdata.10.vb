@@ -231,8 +231,8 @@ Partial Public Class frmexpdata
 								' Each file goes into the folder of the chosen target; only the
 								' file name changes between iterations.
 								TargetFile = strPath + "\" + SourceFile
-								Encrypt_Decrypt(SourceFile, TargetFile)
-								Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+								Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
+								If blnCopied Then DeleteSourceFile(SourceFile)
 							Next
 						Next
 					Else
@@ -250,7 +250,7 @@ Partial Public Class frmexpdata
 							Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
 							' Here each file is deleted right after its own copy, unlike the cases
 							' below that copy everything first.
-							Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+							If blnCopied Then DeleteSourceFile(SourceFile)
 						Next
 						SourceFile = SourcePath + TableName
 					End If
@@ -274,7 +274,7 @@ Partial Public Class frmexpdata
 						If UCase(SourceFile) <> UCase(TargetFile) Then
 							flg = True
 							Dim flgstatus As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-							DeleteSourceFile(SourceFile)
+							If flgstatus Then DeleteSourceFile(SourceFile)
 						End If
 						Dim objdirectory As String = Path.GetDirectoryName(CStr(TargetFile))
 						' The archive work happens in a sibling folder: for target "C:\exp\a.tab"
@@ -347,10 +347,10 @@ Partial Public Class frmexpdata
 						If UCase(SourceFile) <> UCase(TargetFile) Then
 							flg = True
 							Dim flgstatus As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-							Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+							If flgstatus Then DeleteSourceFile(SourceFile)
 						End If
 						If CompressFlag = "" Then
-							File.Copy(CStr(TargetFile), CStr(TargetFile & ".bakup"))
+							File.Copy(CStr(TargetFile), CStr(TargetFile & ".bakup"), True)
 							FileSignWrite(CStr(TargetFile))
 							msg = "Data Exported Successfully in path = " + TableName + "" + TargetFile + ""
 						Else
@@ -471,7 +471,7 @@ Partial Public Class frmexpdata
 						If UCase(SourceFile) <> UCase(TargetFile) Then
 							Dim flgstatus As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
 							flg = True
-							Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+							If flgstatus Then DeleteSourceFile(SourceFile)
 						End If
 						If EncryptFileFlag = "" Then
 							System.Threading.Thread.Sleep(5000)
@@ -498,9 +498,9 @@ Partial Public Class frmexpdata
 							SourceFile = SourcePath + strPoaFile
 							TargetFile = strPath + strPoaFile
 							If UCase(SourceFile) <> UCase(TargetFile) Then
-								Encrypt_Decrypt(SourceFile, TargetFile)
+								Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
 								flg = True
-								DeleteSourceFile(SourceFile)
+								If blnCopied Then DeleteSourceFile(SourceFile)
 							End If
 						End If
 						If nchksignmodified.Checked Then
@@ -508,7 +508,7 @@ Partial Public Class frmexpdata
 							TargetFile = strPath + strSignFile
 							If UCase(SourceFile) <> UCase(TargetFile) Then
 								Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-								DeleteSourceFile(SourceFile)
+								If blnCopied Then DeleteSourceFile(SourceFile)
 							End If
 						End If
 						If nchksignmodified.CheckState = CheckState.Checked Then
@@ -681,7 +681,7 @@ Partial Public Class frmexpdata
 					If strFile = "" Then Exit Sub
 					If UCase(SourceFile) <> UCase(TargetFile) Then
 						Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-						Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+						If blnCopied Then DeleteSourceFile(SourceFile)
 						flg = True
 					End If
 					msg = "Data Exported Successfully in path = " + TableName + "" + TargetFile
@@ -696,7 +696,7 @@ Partial Public Class frmexpdata
 						TargetFile = strPath + strFile
 						If UCase(SourceFile) <> UCase(TargetFile) Then
 							Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-							DeleteSourceFile(SourceFile)
+							If blnCopied Then DeleteSourceFile(SourceFile)
 						End If
 					Next
 					XtraMessageBox.Show(Me, "File Exported Successfully in path = " + strPath, "" + Text)
@@ -720,9 +720,9 @@ Partial Public Class frmexpdata
 					If strFile = "" Then Exit Sub
 					If UCase(SourceFile) <> UCase(TargetFile) Then
 						Logger.WriteLog(LogCategory.Debug, "")
-						Encrypt_Decrypt(SourceFile, TargetFile)
+						Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
 						Logger.WriteLog(LogCategory.Debug, "")
-						DeleteSourceFile(SourceFile)
+						If blnCopied Then DeleteSourceFile(SourceFile)
 						flg = True
 					End If
 					If ExportToServer Then
@@ -883,7 +883,7 @@ Partial Public Class frmexpdata
 						TargetFile = strPath + "" + strSearchName
 						If UCase(SourceFile) <> UCase(TargetFile) Then
 							Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-							DeleteSourceFile(SourceFile)
+							If blnCopied Then DeleteSourceFile(SourceFile)
 							flg = True
 						End If
 					End If
@@ -904,7 +904,7 @@ Partial Public Class frmexpdata
 					If strFile = "" Then Exit Sub
 					If UCase(SourceFile) <> UCase(TargetFile) Then
 						Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-						DeleteSourceFile(SourceFile)
+						If blnCopied Then DeleteSourceFile(SourceFile)
 						flg = True
 					End If
 					msg = "Data Exported Successfully in path = " + SourceFile + "" + TargetFile
@@ -914,7 +914,7 @@ Partial Public Class frmexpdata
 					If strFile = "" Then Exit Sub
 					If UCase(SourceFile) <> UCase(TargetFile) Then
 						Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-						Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+						If blnCopied Then DeleteSourceFile(SourceFile)
 						flg = True
 					End If
 					msg = "Data Exported Successfully in path = " + SourceFile + "" + TargetFile
@@ -936,7 +936,7 @@ Partial Public Class frmexpdata
 					If strFile = "" Then Exit Sub
 					If UCase(SourceFile) <> UCase(TargetFile) Then
 						Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-						Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+						If blnCopied Then DeleteSourceFile(SourceFile)
 						flg = True
 					End If
 					msg = "Data Exported Successfully in path = " + SourceFile + "" + TargetFile
@@ -976,8 +976,8 @@ Partial Public Class frmexpdata
 					TargetFile = frmMenu.Cmdlg.FileName + ""
 					If strFile = "" Then Exit Sub
 					If UCase(SourceFile) <> UCase(TargetFile) Then
-						Encrypt_Decrypt(SourceFile, TargetFile)
-						DeleteSourceFile(SourceFile)
+						Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
+						If blnCopied Then DeleteSourceFile(SourceFile)
 						flg = True
 					End If
 					msg = "Data Exported Successfully in path = " + SourceFile + "" + TargetFile
@@ -1008,7 +1008,7 @@ Partial Public Class frmexpdata
 					If strFile = "" Then Exit Sub
 					If UCase(SourceFile) <> UCase(TargetFile) Then
 						Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-						Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+						If blnCopied Then DeleteSourceFile(SourceFile)
 						flg = True
 					End If
 					msg = "Data Exported Successfully in path = " + SourceFile + "" + TargetFile
@@ -1056,7 +1056,7 @@ Partial Public Class frmexpdata
 					If strFile = "" Then Exit Sub
 					If UCase(SourceFile) <> UCase(TargetFile) Then
 						Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-						DeleteSourceFile(SourceFile)
+						If blnCopied Then DeleteSourceFile(SourceFile)
 						flg = True
 					End If
 					msg = "Data Exported Successfully in path = " + SourceFile + "" + TargetFile
@@ -1104,7 +1104,7 @@ Partial Public Class frmexpdata
 					If strFile = "" Then Exit Sub
 					If UCase(SourceFile) <> UCase(TargetFile) Then
 						Dim blnCopied As Boolean = Encrypt_Decrypt(SourceFile, TargetFile)
-						Dim blnDeleted As Boolean = DeleteSourceFile(SourceFile)
+						If blnCopied Then DeleteSourceFile(SourceFile)
 						flg = True
 					End If
 					msg = "Data Exported Successfully in path = " + SourceFile + "" + TargetFile
