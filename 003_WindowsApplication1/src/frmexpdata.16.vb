@@ -101,7 +101,7 @@ Inherits DevExpress.XtraEditors.XtraForm
                     ' is not affected by Option Compare Text, so UCase is what makes the match
                     ' case-insensitive.
                     If UCase(item_name).IndexOf("ORIGINAL") > 0 Then
-                        fs = New FileStream(cs_exp_folder & "\" & cs_crdt_acctnbr & "\" & item_fileplace.ToString.Trim & "." & "ZIP", FileMode.OpenOrCreate, FileAccess.ReadWrite)
+                        fs = New FileStream(cs_exp_folder & "\" & cs_crdt_acctnbr & "\" & item_fileplace.ToString.Trim & "." & "ZIP", FileMode.Create, FileAccess.ReadWrite)
                         fs.Write(blob, 0, blob.Length)
                         fs.Close()
                         fs = Nothing
@@ -122,12 +122,12 @@ Inherits DevExpress.XtraEditors.XtraForm
                         ' Signature images are written beside the account folders as
                         ' "<account>.jpg". They are not merged and are not deleted with the
                         ' folders.
-                        fs = New FileStream(cs_exp_folder & "\" & cs_crdt_acctnbr & ".jpg", FileMode.OpenOrCreate, FileAccess.ReadWrite)
+                        fs = New FileStream(cs_exp_folder & "\" & cs_crdt_acctnbr & ".jpg", FileMode.Create, FileAccess.ReadWrite)
                         fs.Write(blob, 0, blob.Length)
                         fs.Close()
                         fs = Nothing
                     Else
-                        fs = New FileStream(cs_exp_folder & "\" & cs_crdt_acctnbr & "\" & item_fileplace.ToString.Trim & "." & "PDF", FileMode.OpenOrCreate, FileAccess.ReadWrite)
+                        fs = New FileStream(cs_exp_folder & "\" & cs_crdt_acctnbr & "\" & item_fileplace.ToString.Trim & "." & "PDF", FileMode.Create, FileAccess.ReadWrite)
                         fs.Write(blob, 0, blob.Length)
                         fs.Close()
                         fs = Nothing
