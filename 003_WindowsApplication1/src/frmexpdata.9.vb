@@ -148,7 +148,7 @@ Partial Public Class frmexpdata
             ' In this cloud path the second argument carries the quoted reference list, while the
             ' on-premises call above passes CBranchCode in that position. The first argument is
             ' the fixed value set just above rather than the status derived from cmbckycoption.
-            Dim resmess As String = EnvConfigSection.ENV_OBJ.UploadtoKRAAPI(clientss, CBIList, 0, ddpDateFrom.Text, ddpDateTo.Text, leucccategory.EditValue, "", dtKRAappdt.Text, chkSelectAll.CheckState, IIf(cmbckycoption.Text = "CCC&INDV", CCMService.Common.Constants.ONE, CCMService.Common.Constants.ZERO), cboclientstatus.Text.Trim().Substring(0, 1), cmbDateCriteria.Text.Substring(0, 1), lekraupdateFlag.EditValue, True, cmbckycoption.Text)
+            Dim resmess As String = EnvConfigSection.ENV_OBJ.UploadtoKRAAPI(clientss, CBIList, 0, ddpDateFrom.Text, ddpDateTo.Text, leucccategory.EditValue, "", dtKRAappdt.Text, chkSelectAll.CheckState, IIf(cmbckycoption.Text = "CCC&INDV", CCMService.Common.Constants.ONE, CCMService.Common.Constants.ZERO), If(cboclientstatus.Text.Trim() = "", String.Empty, cboclientstatus.Text.Trim().Substring(0, 1)), cmbDateCriteria.Text.Substring(0, 1), lekraupdateFlag.EditValue, True, cmbckycoption.Text)
             WaitForm.Instance("Please wait...") = False
             If resmess Is Nothing Or resmess = "NO Records" Then
                 XtraMessageBox.Show(CCMService.Common.Constants.NO_DATA_FND, Me.Text)
