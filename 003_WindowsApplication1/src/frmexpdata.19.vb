@@ -61,7 +61,7 @@ Partial Public Class frmexpdata
             Dim frmgrid As frmdisplaygrid
 
             ServicePointManager.ServerCertificateValidationCallback = New RemoteCertificateValidationCallback(AddressOf ValidateServerCertificate)
-            ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls Or SecurityProtocolType.Tls11 Or SecurityProtocolType.Tls12
+            ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
             ServicePointManager.Expect100Continue = True
 
             Logger.WriteLog(5, "validate inquiry" + inqtype)
