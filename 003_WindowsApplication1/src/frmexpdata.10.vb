@@ -1040,7 +1040,7 @@ Partial Public Class frmexpdata
 						.CheckPathExists = True
 						For Each objItem As Object In BarManagerExpData.Items
 							If Not (objItem.Item.Caption = "") Then
-								If objItem.Item = "" Then
+								If objItem.Item.Caption = "" Then
 									objItem.Visible = False
 								Else
 									objItem.Visible = True
@@ -1088,7 +1088,7 @@ Partial Public Class frmexpdata
 						.CheckPathExists = True
 						For Each objItem As Object In BarManagerExpData.Items
 							If Not (objItem.Item.Caption = "") Then
-								If objItem.Item = "" Then
+								If objItem.Item.Caption = "" Then
 									objItem.Visible = False
 								Else
 									objItem.Visible = True
