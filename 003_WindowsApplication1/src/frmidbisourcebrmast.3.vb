@@ -114,7 +114,7 @@ Partial Public Class frmidbisourcebrmast
         Catch exp As Exception
             If Regex.IsMatch(exp.StackTrace, LD_GetQueryMaster(68461)) Then
                 If Val(Regex.Match(exp.StackTrace, LD_GetQueryMaster(68461)).Index) > 0 Then
-                    intProcCallLineNo = exp.StackTrace.Substring(Regex.Match(exp.StackTrace, LD_GetQueryMaster(68461)).Index + 6)
+                    intProcCallLineNo = Val(Regex.Match(exp.StackTrace.Substring(Regex.Match(exp.StackTrace, LD_GetQueryMaster(68461)).Index + 6), "\d+").Value)
                 End If
             End If
             Dim result = XtraMessageBox.Show(Me, LD_GetQueryMaster(67298) & exp.Message & LD_GetQueryMaster(1099061) & MethodBase.GetCurrentMethod().Name & LD_GetQueryMaster(67344) & intProcCallLineNo, LD_GetQueryMaster(3656295))
