@@ -156,7 +156,7 @@ Partial Public Class frmidbisourcebrmast
         Catch ex As Exception
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "\.vb:") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "\.vb:").Index) > 0 Then
-                    intR = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "\.vb:").Index + 6)
+                    intR = Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "\.vb:").Index + 4), "\d+").Value)
                 End If
             End If
             XtraMessageBox.Show(Me, "Message: " & ex.Message & vbCrLf & "Procedure : " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Row No. : " & intR, CCMService.Common.MsgTitle())
