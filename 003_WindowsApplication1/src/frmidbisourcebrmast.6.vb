@@ -128,7 +128,7 @@ Public Class frmidbisourcebrmast
             Dim liLineNo As Integer
             If (Regex.IsMatch(ex.StackTrace, ":line")) Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    liLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    liLineNo = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
 
@@ -173,7 +173,7 @@ Public Class frmidbisourcebrmast
 
             If (Regex.IsMatch(ex.StackTrace, ":line")) Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    liLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    liLineNo = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & liLineNo, "ZENSATRO Error")
@@ -269,7 +269,7 @@ Public Class frmidbisourcebrmast
 
             If (Regex.IsMatch(ex.StackTrace, ":line")) Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    liLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    liLineNo = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & liLineNo, "ZENSATRO Error")
@@ -305,7 +305,7 @@ Public Class frmidbisourcebrmast
             Dim liLineNo As Integer
             If (Regex.IsMatch(ex.StackTrace, ":line")) Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    liLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    liLineNo = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & liLineNo, "ZENSATRO Error")
@@ -705,7 +705,7 @@ Public Class frmidbisourcebrmast
             Dim liLineNo As Integer
             If (Regex.IsMatch(ex.StackTrace, ":line")) Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    liLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    liLineNo = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & liLineNo, "LCCM Error")
@@ -1044,7 +1044,7 @@ Public Class frmidbisourcebrmast
             Dim liLineNo As Integer
             If (Regex.IsMatch(ex.StackTrace, ":line")) Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    liLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    liLineNo = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6))
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf & "Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & vbCrLf & "Line No : " & liLineNo, "ZENSATRO Error")
