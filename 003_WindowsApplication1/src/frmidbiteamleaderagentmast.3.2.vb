@@ -207,7 +207,7 @@ Partial Public Class frmidbiteamleaderagentmast
             ' space). It stays 0 when the trace carries no line information.
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lcErrline = ex.StackTrace.Substring(CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) + 6)
+                    lcErrline = Val(ex.StackTrace.Substring(CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) + 6))
                 End If
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf &
@@ -302,7 +302,7 @@ Partial Public Class frmidbiteamleaderagentmast
             Dim lcErrline As Integer
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lcErrline = ex.StackTrace.Substring(CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) + 6)
+                    lcErrline = Val(ex.StackTrace.Substring(CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) + 6))
                 End If
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error Description : " & ex.Message & vbCrLf &
