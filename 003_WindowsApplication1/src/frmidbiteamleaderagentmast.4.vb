@@ -141,7 +141,7 @@ Partial Public Class frmidbiteamleaderagentmast
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, "line ") Then
                 If Val(Regex.Match(ex.StackTrace, "line ").Index) > 0 Then
-                    intLineNo = CType(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line ").Index + 6), Integer)
+                    intLineNo = CInt(Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line ").Index + 5)))
                 End If
             End If
             Dim Res As DialogResult = XtraMessageBox.Show(Me, "Error:" + ex.Message + ": at " + System.Reflection.MethodBase.GetCurrentMethod().Name + ", line : " + CType(intLineNo, String), "Error")
