@@ -97,10 +97,10 @@ Partial Public Class frmidbiteamleaderagentmast
 
             If Regex.IsMatch(objException.StackTrace, CC.LANG.LD_MessageNo.ID_68461) Then
                 ' The line number stays 0 when the pattern is missing or matches at the very start
-                ' of the trace. Otherwise, the trace text from six characters past the match is
-                ' converted with CInt.
+                ' of the trace. Otherwise, the first number in the trace text from six characters
+                ' past the match is taken.
                 If Val(Regex.Match(objException.StackTrace, CC.LANG.LD_MessageNo.ID_68461).Index) > 0 Then
-                    ErrorLineNumber = CInt(objException.StackTrace.Substring(Regex.Match(objException.StackTrace, CC.LANG.LD_MessageNo.ID_68461).Index + 6))
+                    ErrorLineNumber = CInt(Val(Regex.Match(objException.StackTrace.Substring(Regex.Match(objException.StackTrace, CC.LANG.LD_MessageNo.ID_68461).Index + 6), "\d+").Value))
                 End If
             End If
             Dim result As DialogResult = XtraMessageBox.Show(Me, CC.LANG.LD_MessageNo.ID_67298 & objException.Message & CC.LANG.LD_MessageNo.ID_1099061 & MethodBase.GetCurrentMethod().Name & CC.LANG.LD_MessageNo.ID_67344 & ErrorLineNumber, CC.LANG.LD_MessageNo.ID_3656295)
@@ -144,7 +144,7 @@ Partial Public Class frmidbiteamleaderagentmast
 
             If Regex.IsMatch(objException.StackTrace, CC.LANG.LD_MessageNo.ID_68461) Then
                 If Val(Regex.Match(objException.StackTrace, CC.LANG.LD_MessageNo.ID_68461).Index) > 0 Then
-                    ErrorLineNumber = CInt(objException.StackTrace.Substring(Regex.Match(objException.StackTrace, CC.LANG.LD_MessageNo.ID_68461).Index + 6))
+                    ErrorLineNumber = CInt(Val(Regex.Match(objException.StackTrace.Substring(Regex.Match(objException.StackTrace, CC.LANG.LD_MessageNo.ID_68461).Index + 6), "\d+").Value))
                 End If
             End If
             XtraMessageBox.Show(Me, CC.LANG.LD_MessageNo.ID_67298 & objException.Message & CC.LANG.LD_MessageNo.ID_1099061 & MethodBase.GetCurrentMethod().Name & CC.LANG.LD_MessageNo.ID_67344 & ErrorLineNumber, CC.LANG.LD_MessageNo.ID_3656295)
