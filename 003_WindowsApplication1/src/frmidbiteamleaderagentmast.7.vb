@@ -88,7 +88,7 @@ Partial Public Class frmidbiteamleaderagentmast
         Catch ex As Exception
             If Regex.IsMatch(ex.StackTrace, "on line\s") Then
                 If Val(Regex.Match(ex.StackTrace, "on line\s").Index) > 0 Then
-                    linenumber = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "on line\s").Index + 6)
+                    linenumber = Val(Regex.Match(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "on line\s").Index + 6), "\d+").Value)
                 End If
 
             End If
