@@ -209,11 +209,10 @@ Partial Public Class frmidbiicmsdstmast
 
         ElseIf lcReply = vbNo Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' This reads mCucat before the next line overwrites it, so the code box stays editable
-            ' only when an insert was in progress.
+            ' mCucat keeps the pending mode, so the code box stays editable only when an insert
+            ' was in progress.
             ctxtICMSDSTCode.Enabled = IIf(mCucat = "I", True, False)
 
-            mCucat = "X"
         ElseIf lcReply = vbCancel Then
             ' This repeats the refresh reset without asking. Unlike refresh, it enables the
             ' navigator even when the table has no rows.
