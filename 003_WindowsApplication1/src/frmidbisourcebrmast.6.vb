@@ -607,12 +607,9 @@ Public Class frmidbisourcebrmast
 
         ElseIf CInt(iSwitchvar) = 7 Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' The IIf must read mCucat before the next line overwrites it with "X". In the other
-            ' order the code field would always stay disabled.
+            ' mCucat keeps the pending mode, so the code field stays editable only for a new
+            ' record and the Leave checks guarded by "I" or "U" still run.
             ctxtSbrCode.Enabled = IIf(mCucat = "I", True, False)
-            ' From here mCucat is "X", so the Leave checks guarded by "I" or "U" no longer run for
-            ' this form.
-            mCucat = "X"
 
         ElseIf CInt(iSwitchvar) = 2 Then
 
