@@ -127,11 +127,10 @@ Partial Public Class frmidbiteamleaderagentmast
                 Me.DNFillDisplay.Enabled = True
             End If
         ElseIf lcResult = 7 Then
-            mCucat = "U"
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' In edit mode the code box stays locked so the record key cannot change. This is why
-            ' the code's Leave validation only runs in insert mode.
-            ctxtTeamleaderagentcode.Enabled = False
+            ' mCucat keeps the pending mode. In edit mode the code box stays locked so the record
+            ' key cannot change. This is why the code's Leave validation only runs in insert mode.
+            ctxtTeamleaderagentcode.Enabled = IIf(mCucat = "I", True, False)
         ElseIf lcResult = 2 Then
             moLdcommFunc.LD_EnableChange(Me, False)
             For Each loToolstripMenuItem As Object In brMainMenu.Items
