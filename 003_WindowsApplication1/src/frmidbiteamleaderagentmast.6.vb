@@ -106,10 +106,10 @@ Partial Public Class frmidbiteamleaderagentmast
             End If
         ElseIf MsgResult = 7 Then
             ' The code field stays locked in Modify mode because it identifies the record being
-            ' changed.
-            AddMode = "Modify"
+            ' changed. A new record stays in Add mode.
+            If AddMode <> "Add" Then AddMode = "Modify"
             LDComFun.LD_EnableChange(Me, True)
-            ctxtTeamleaderagentcode.Enabled = False
+            ctxtTeamleaderagentcode.Enabled = IIf(AddMode = "Add", True, False)
         ElseIf MsgResult = 2 Then
             ' Items tagged "Process" are disabled and all other toolbar items are enabled.
             LDComFun.LD_EnableChange(Me, False)
