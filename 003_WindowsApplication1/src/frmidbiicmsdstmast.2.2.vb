@@ -88,6 +88,7 @@ Partial Public Class frmidbiicmsdstmast
             ' built.
             WaitForm.Instance("Loading...") = False
         Catch loException As Exception
+            WaitForm.Instance("Loading...") = False
             CatchOperations(loException, Me)
         End Try
 
