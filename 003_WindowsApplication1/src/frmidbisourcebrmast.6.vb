@@ -125,6 +125,7 @@ Public Class frmidbisourcebrmast
             ' This closes the wait form opened in the constructor.
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             Dim liLineNo As Integer
             If (Regex.IsMatch(ex.StackTrace, ":line")) Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
