@@ -71,7 +71,7 @@ Partial Public Class frmidbiteamleaderagentmast
                 .Add("&Edit$1")
                 .Add("&Delete$2")
                 .Add("&Save$3")
-                .Add("Ex&cel$4")
+                .Add("Exce&l$4")
                 .Add("Sear&ch$5")
                 .Add("&Browse$6")
                 .Add("E&xit$7")
