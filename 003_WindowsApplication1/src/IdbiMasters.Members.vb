@@ -646,7 +646,7 @@ Partial Public Class frmidbifranchiseemast
         Me.Top = 0
         Me.Left = 0
         Try
-            moLDToolBar.LD_ToolBar(Me, brMainMenu, Bar1, New ArrayList From {"&Add$0", "&Edit$1", "&Delete$2", "&Save$3", "Ex&cel$4", "Sear&ch$5", "&Browse$6", "E&xit$7"})
+            moLDToolBar.LD_ToolBar(Me, brMainMenu, Bar1, New ArrayList From {"&Add$0", "&Edit$1", "&Delete$2", "&Save$3", "Exce&l$4", "Sear&ch$5", "&Browse$6", "E&xit$7"})
             FillDNFillDisplay()
             FillComboBox()
             If moDataTable.Rows.Count > 0 Then DisplayRecords(moDataTable.Rows(0)(0).ToString)
