@@ -331,6 +331,7 @@ Partial Public Class frmidbifranchiseemast
             DisplayRecords(CStr(larrResult(0))) '+++ Display Records
             ' This keeps the navigator in step with the record picked in the search.
             Me.DNFillDisplay.Position = .pnNetPosition
+            .Dispose()
         End With
     End Sub
 
