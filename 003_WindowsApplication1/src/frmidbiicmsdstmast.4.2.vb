@@ -272,6 +272,7 @@ Partial Public Class frmidbiicmsdstmast
 
             ' The navigator is moved to the found record so that Next and Prev continue from it.
             DNFillDisplay.Position = .pnNetPosition
+            .Dispose()
         End With
     End Sub
 
