@@ -176,6 +176,7 @@ Partial Public Class frmidbiteamleaderagentmast
             ' This keeps the navigator in step with the record found, so First/Prev/Next continue
             ' from it.
             DNFillDisplay.Position = .pnNetPosition
+            .Dispose()
         End With
     End Sub
     Private Sub DNFillDisplay_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.NavigatorButtonClickEventArgs) Handles DNFillDisplay.ButtonClick
