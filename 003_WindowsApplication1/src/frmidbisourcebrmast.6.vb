@@ -668,6 +668,7 @@ Public Class frmidbisourcebrmast
         larrstring = Split(lofind.pcSearchRetString, "¥")
         DisplayRecords(larrstring(0))
         DNFillDisplay.Position = lofind.pnNetPosition
+        lofind.Dispose()
     End Sub
 
 #End Region ' End Find 
