@@ -84,6 +84,64 @@ Public Class IdbiMastersTests
         End Try
     End Sub
 
+    ''' <summary>Issue 112: Save answered No goes back to the new entry in add mode, so Save answered Yes then adds it
+    ''' (the mode was lost to "X" or taken for a change).</summary>
+    <Theory>
+    <InlineData("mnuNorbenoFranchisee", "frmidbifranchiseemast", "ctxtFranchiseeCode", "ctxtFranchiseeName", "tblidbifranchisee", "cfranchiseecode", "FRN", "Noronha", "leRegionCode=WR;leBranchCode=SBR;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Calangute;ctxtPinCode=403516;ctxtCountry=India")>
+    <InlineData("mnuNorbenoTeamleaderdst", "frmidbiteamleaderdstmast", "ctxtTeamleaderagentcode", "ctxtTeamleaderagentname", "tblidbiteamleaderdst", "cteamleaderdstcode", "TLN", "Noronha", "leBranchCode=SBR;leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;leAgentCode=RET;ctxtAddress1=Altinho;ctxtPinCode=403001;ctxtCountry=India;ctxtPanNumber=ABCPN1234K;ctxtBankName=Canara")>
+    <InlineData("mnuNorbenoICMSDst", "frmidbiicmsdstmast", "ctxtICMSDSTCode", "ctxtICMSDSTName", "tblidbiicmsdst", "cicmsdstcode", "ICN", "Noronha", "leBranchCode=SBR;leRegionCode=WR;leTeamLeaderDSTCode=TLS;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;leAgentCategoryCode=RET;ctxtAddress1=Fontainhas;ctxtPinCode=403001;ctxtCountry=India")>
+    <InlineData("mnuNorbenoTeamLeaderAgent", "frmidbiteamleaderagentmast", "ctxtTeamleaderagentcode", "ctxtTeamleaderagentname", "tblidbiteamleaderagent", "cteamleaderagentcode", "TAN", "Noronha", "leBranchCode=SBR;leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;leAgentCode=RET;ctxtAddress1=Campal;ctxtPinCode=403001;ctxtCountry=India;ctxtPanNumber=ABCPN1234K")>
+    <InlineData("mnuidbisourcebranch", "frmidbisourcebrmast", "ctxtSbrCode", "ctxtSbrname", "tblidbisourcebr", "csbrcode", "BRN", "Ponda", "leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Church Square;ctxtPinCode=403001;ctxtCountry=India")>
+    Public Sub NewRecordSavesAfterSaveAnsweredNo(item As String, screenName As String, codeBox As String, nameBox As String, table As String,
+                                                 codeColumn As String, code As String, name As String, choice As String)
+        Dim opened = OtherMastersTests.Opened(item, screenName)
+        Dim screen = opened.Screen
+        Try
+            OtherMastersTests.Rows($"delete from {table} where {codeColumn} = :a", code)
+            OtherMastersTests.Click(screen, "Add")
+            OtherMastersTests.Type(screen, codeBox, code)
+            OtherMastersTests.Type(screen, nameBox, name)
+            For Each pick In choice.Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
+                CType(OtherMastersTests.Member(screen, pick.Split("="c)(0)), DevExpress.XtraEditors.BaseEdit).EditValue = pick.Split("="c)(1)
+            Next
+            OtherMastersTests.Click(screen, "Save", answer:=DialogResult.No)
+            Dim saved = OtherMastersTests.Click(screen, "Save")
+            Assert.True(saved.Contains("Record Saved Successfully"), String.Join("|", saved))
+            Assert.Equal(1, Rows($"select 1 from {table} where {codeColumn} = '{code}'").Rows.Count)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>Issue 112: an ICMS DST saved without a team leader shows when Browse picks it, so Delete removes that one
+    ''' and not the one shown before it.</summary>
+    <Fact>
+    Public Sub IcmsDstWithoutTeamLeaderShowsAndDeletes()
+        Dim opened = OtherMastersTests.Opened("mnuNorbenoICMSDst", "frmidbiicmsdstmast")
+        Dim screen = opened.Screen
+        Try
+            OtherMastersTests.Rows("delete from tblidbiicmsdst where cicmsdstcode in (:a, :b)", "IC5", "IC6")
+            For Each row In {("IC5", "Lobo", "leTeamLeaderDSTCode=TLS"), ("IC6", "Mascarenhas", "")}
+                OtherMastersTests.Click(screen, "Add")
+                OtherMastersTests.Type(screen, "ctxtICMSDSTCode", row.Item1)
+                OtherMastersTests.Type(screen, "ctxtICMSDSTName", row.Item2)
+                For Each pick In ("leBranchCode=SBR;leRegionCode=WR;leCityCode=PNJ;leAgentCategoryCode=RET;" & row.Item3).Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
+                    CType(OtherMastersTests.Member(screen, pick.Split("="c)(0)), DevExpress.XtraEditors.BaseEdit).EditValue = pick.Split("="c)(1)
+                Next
+                Dim saved = OtherMastersTests.Click(screen, "Save")
+                Assert.True(saved.Contains("Record Saved Successfully"), String.Join("|", saved))
+            Next
+            OtherMastersTests.Click(screen, "Browse", pick:="IC5")
+            OtherMastersTests.Click(screen, "Browse", pick:="IC6")
+            Assert.Equal("IC6", CStr(OtherMastersTests.Member(screen, "ctxtICMSDSTCode").Text))
+            OtherMastersTests.Click(screen, "Delete")
+            Assert.Equal(0, Rows("select 1 from tblidbiicmsdst where cicmsdstcode = 'IC6'").Rows.Count)
+            Assert.Equal(1, Rows("select 1 from tblidbiicmsdst where cicmsdstcode = 'IC5'").Rows.Count)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' The region master through its toolbar: add two regions and save each, pick the first in the grid of regions,
     ''' rename it and save, pick the second and delete it, exit.
