@@ -166,7 +166,7 @@ Public Class frmpicedit
 
                 ' Only the width is checked: a drag to the left or a plain click ends here without
                 ' cropping. An upward drag gives a negative height, and the bitmap below throws,
-                ' which the catch swallows.
+                ' which the catch shows.
                 If newXCur < 1 Then
 
                     Exit Sub
@@ -186,7 +186,7 @@ Public Class frmpicedit
                     End Using
                 End Using
                 ' Cropping needs mcnewfile, which only Resize sets. Before that, the save fails
-                ' and the catch ends the handler. The crop is always written as JPEG.
+                ' and the catch shows why. The crop is always written as JPEG.
                 im2Show.Save(mcnewfile, System.Drawing.Imaging.ImageFormat.Jpeg)
 
                 Using loaded As Image = Image.FromFile(mcnewfile)
@@ -196,6 +196,7 @@ Public Class frmpicedit
                 txtHight.Text = picEdit.Image.Size.Height
                 lblSize.Text = Math.Round(FileLen(mcnewfile) / 1000) & " KB"
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         Catch ex As Exception
         End Try
