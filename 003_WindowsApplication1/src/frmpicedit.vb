@@ -214,7 +214,7 @@ Public Class frmpicedit
         txtWidth.Text = picEdit.Image.Size.Width
         txtHight.Text = picEdit.Image.Size.Height
 
-        lblSize.Text = Math.Round(FileLen(mcsourcefile) / 1000) & " KB"
+        lblSize.Text = Math.Round(FileLen(mcimgfile) / 1000) & " KB"
 
 
         Dim dpi As Integer =
