@@ -48,9 +48,11 @@ Partial Public Class frmscansignatureNew
                         mvarFileName1 = SCN_Path
                         If RetStrg = "" Then Exit Function
                         If System.IO.File.Exists(mvarFileName1) Then
-                            ' The file is only deleted if the user answers Yes.
+                            ' The file is only deleted if the user answers Yes; No keeps it and returns False.
                             If DevExpress.XtraEditors.XtraMessageBox.Show("This File already Scanned do you wish to override?", FilenameQuestionInfo1 & Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                                 Kill(mvarFileName1)
+                            Else
+                                Exit Function
                             End If
                         End If
                         System.IO.File.Copy(CStr(mvarFileName), CStr(mvarFileName1), True)
