@@ -296,6 +296,8 @@ Partial Public Class frmscansignatureNew
                         Dim tnypesan As DialogResult = XtraMessageBox.Show("Sudah Ada Signature, Buat Baru? ", "Info - " + Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                         If tnypesan = Windows.Forms.DialogResult.Yes Then
                             Kill(nonsppdfszscan)
+                        Else
+                            Exit Sub
                         End If
                     End If
                     Dim dbscanFoto As Object = dp.ShowAcquireImage(DeviceType:=WIA.WiaDeviceType.UnspecifiedDeviceType, Intent:=WIA.WiaImageIntent.UnspecifiedIntent, Bias:=WIA.WiaImageBias.MaximizeQuality, FormatID:="{B96B3CAF-0728-11D3-9D7B-0000F81EF32E}", AlwaysSelectDevice:=False, UseCommonUI:=True, CancelError:=False)
