@@ -99,9 +99,10 @@ Partial Public Class frmscansignatureNew
                         End If
                     End If
                     ' With CancelError set to False, cancelling the scan dialog returns Nothing
-                    ' instead of raising. The SaveFile call below then fails and the Catch only
-                    ' logs it, so no file is written and nothing is sent.
+                    ' instead of raising, and the click then ends: no file is written and nothing
+                    ' is sent.
                     dbscan = dp.ShowAcquireImage(DeviceType:=WIA.WiaDeviceType.UnspecifiedDeviceType, Intent:=WIA.WiaImageIntent.UnspecifiedIntent, Bias:=WIA.WiaImageBias.MaximizeQuality, FormatID:="{B96B3CAE-0728-11D3-9D7B-0000F81EF32E}", AlwaysSelectDevice:=False, UseCommonUI:=True, CancelError:=False)
+                    If dbscan Is Nothing Then Exit Sub
                     dbscan.SaveFile(nonsppdfszscan)
                     'simpan nilai input efile
                     cobascan = Format(Now, "hh:mm:ss")
@@ -301,6 +302,7 @@ Partial Public Class frmscansignatureNew
                         End If
                     End If
                     Dim dbscanFoto As Object = dp.ShowAcquireImage(DeviceType:=WIA.WiaDeviceType.UnspecifiedDeviceType, Intent:=WIA.WiaImageIntent.UnspecifiedIntent, Bias:=WIA.WiaImageBias.MaximizeQuality, FormatID:="{B96B3CAF-0728-11D3-9D7B-0000F81EF32E}", AlwaysSelectDevice:=False, UseCommonUI:=True, CancelError:=False)
+                    If dbscanFoto Is Nothing Then Exit Sub
                     dbscanFoto.SaveFile(nonsppdfszscan)
                     Dim ArrListFoto As New ArrayList
                     Dim serialFoto As String
