@@ -276,7 +276,9 @@ Partial Public Class frmscansignatureNew
                     Else
                         XtraMessageBox.Show(serialHolder.Substring(2), "Info - " + Text, MessageBoxButtons.OK)
                     End If
-                    AxImgMain.Image = Image.FromFile(vgPth + "SIGN\" + nonsppdfssigns)
+                    Using imgScan As Image = Image.FromFile(vgPth + "SIGN\" + nonsppdfssigns)
+                        AxImgMain.Image = New Bitmap(imgScan)
+                    End Using
                     If System.IO.File.Exists(nonsppdfssigns) Then
                         Kill(nonsppdfssigns)
                     End If
@@ -341,7 +343,9 @@ Partial Public Class frmscansignatureNew
                     Else
                         Dim ttdRemote As DialogResult = XtraMessageBox.Show(serialFoto.Substring(2), "Info - " + Text, MessageBoxButtons.OK)
                     End If
-                    AxImgMain.Image = Image.FromFile(vgPth + "FOTO\" + nonsppdfssigns)
+                    Using imgScan As Image = Image.FromFile(vgPth + "FOTO\" + nonsppdfssigns)
+                        AxImgMain.Image = New Bitmap(imgScan)
+                    End Using
                     If System.IO.File.Exists(nonsppdfssigns) Then
                         Kill(nonsppdfssigns)
                     End If
