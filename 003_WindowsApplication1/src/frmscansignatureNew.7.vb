@@ -46,9 +46,9 @@ Partial Public Class frmscansignatureNew
                 If (jenisizin = "S-3") Then
                     'save dokumen
                     If Not System.IO.Directory.Exists(vgPth + "TTD") Then
-                        ' This only shows a message and the scan still goes ahead. Saving into a
-                        ' folder that does not exist raises, and the error lands in the Catch log.
+                        ' This shows a message and ends the click before anything is scanned.
                         Dim dirresultNonSp As DialogResult = XtraMessageBox.Show("Folder TTD belum ada di : " + vgPth + "TTD")
+                        Exit Sub
                     End If
                     sql = "select b.NO_SURAT,a.NO_DOK,a.NO_JENIS,no_file as nmdokF " + Chr(13) + _
                     "FROM M_DOKUMEN a " + Chr(13) + _
@@ -208,6 +208,7 @@ Partial Public Class frmscansignatureNew
                 If (jenisizin = "N-4") Then
                     If Not System.IO.Directory.Exists(vgPth + "SIGN") Then
                         Dim dirresultHolder As DialogResult = XtraMessageBox.Show("Folder TTD belum ada di : " + vgPth + "SIGN")
+                        Exit Sub
                     End If
                     dt2 = Nothing
                     sql = "select count(*) as JML from M_SIGN " + Chr(13)
@@ -290,6 +291,7 @@ Partial Public Class frmscansignatureNew
                 If (jenisizin = "S-1") Then
                     If Not System.IO.Directory.Exists(vgPth + "FOTO") Then
                         Dim dirresultFoto As DialogResult = XtraMessageBox.Show("Folder TTD belum ada di : " + vgPth + "FOTO")
+                        Exit Sub
                     End If
                     nonsppdfszscan = vgPth + "FOTO\" + Trim(noUser) + ".png"
                     nonsppdfssigns = Trim(noUser) + ".png"
