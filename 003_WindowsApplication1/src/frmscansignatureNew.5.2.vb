@@ -206,6 +206,7 @@ Partial Public Class frmscansignatureNew
                 If mcOptionSelectd = "CDSL" Then
                     If Not Directory.Exists(gcLocalOutPutFolder & "\Sign\CDSL\BO") Then
                         XtraMessageBox.Show("File Path Not Found : " & gcLocalOutPutFolder & "\Sign\CDSL\BO")
+                        Return
                     End If
                     ldtSigndetails = Nothing
                     lcQuery = "Select tblcdslcldetails.NDPID from tblcdslcldetails "
@@ -273,6 +274,7 @@ Partial Public Class frmscansignatureNew
                 If mcOptionSelectd = "LD" Then
                     If Not Directory.Exists(gcLocalOutPutFolder & "\Sign\LD") Then
                         XtraMessageBox.Show("File Path Not Found : " & gcLocalOutPutFolder & "\Sign\LD")
+                        Return
                     End If
                     ' Trim turns the integer client number into text, so 1234 gives "1234.bmp".
                     lcSignFilepath = gcLocalOutPutFolder & "\Sign\LD\" & Trim(mnClnumber) & ".bmp"
