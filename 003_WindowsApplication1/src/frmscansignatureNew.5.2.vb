@@ -284,10 +284,15 @@ Partial Public Class frmscansignatureNew
                     If File.Exists(lcSignFilepath) Then
                         If XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                             Kill(lcSignFilepath)
+                        Else
+                            Return
                         End If
                     End If
                     Dim loimgScan As Object
                     loimgScan = loCommonTypeDLG.ShowAcquireImage(WIA.WiaDeviceType.UnspecifiedDeviceType, WIA.WiaImageIntent.UnspecifiedIntent, WIA.WiaImageBias.MaximizeQuality, "{00000000-0000-0000-0000-000000000000}", False, True, False)
+                    If loimgScan Is Nothing Then
+                        Return
+                    End If
                     loimgScan.savefile(lcSignFilepath)
                     Dim ldtarraylistparam As New ArrayList
                     With ldtarraylistparam
