@@ -264,7 +264,9 @@ Partial Public Class frmscansignatureNew
                         Return
                     End If
                     XtraMessageBox.Show(lcReturnvalue.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
-                    AxImgMain.Image = Image.FromFile(gcLocalOutPutFolder & "\Sign\CDSL\BO\b" & mcSignFileName)
+                    Using loSignImage As Image = Image.FromFile(gcLocalOutPutFolder & "\Sign\CDSL\BO\b" & mcSignFileName)
+                        AxImgMain.Image = New Bitmap(loSignImage)
+                    End Using
                     If File.Exists(mcSignFileName) Then
                         Kill(mcSignFileName)
                     End If
@@ -330,7 +332,9 @@ Partial Public Class frmscansignatureNew
                         Return
                     End If
                     XtraMessageBox.Show(lcReturnvalue.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
-                    AxImgMain.Image = Image.FromFile(gcLocalOutPutFolder & "\Sign\LD\" & mcSignFileName)
+                    Using loSignImage As Image = Image.FromFile(gcLocalOutPutFolder & "\Sign\LD\" & mcSignFileName)
+                        AxImgMain.Image = New Bitmap(loSignImage)
+                    End Using
                     If File.Exists(mcSignFileName) Then
                         Kill(mcSignFileName)
                     End If
