@@ -228,8 +228,8 @@ Partial Public Class frmscansignatureNew
                             If File.Exists(pcTargetFile) Then
                                 waitdialog.Dispose()
                                 ' Answering Yes truncates the existing file to zero length instead
-                                ' of deleting it.
-                                If (XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " & Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then File.CreateText(lcFilePathSign).Dispose()
+                                ' of deleting it; No keeps it and ends the import.
+                                If (XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " & Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then File.CreateText(lcFilePathSign).Dispose() Else Exit Sub
                             End If
                             waitdialog.Dispose()
                             File.Copy(mcSourceFile, mcTargetFile, True)
@@ -313,10 +313,10 @@ Partial Public Class frmscansignatureNew
                     If mcSignFileName = "" Then
                         Exit Function
                     End If
-                    ' Answering Yes deletes the existing target. Answering No leaves it in place,
-                    ' and the copy below still runs.
+                    ' Answering Yes deletes the existing target. Answering No leaves it in place
+                    ' and returns False.
                     If File.Exists(pcTargetFile) Then
-                        If (XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " & Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then Kill(pcTargetFile)
+                        If (XtraMessageBox.Show("Signature already scanned, Overwrite ? ", "ZENSATRO - " & Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then Kill(pcTargetFile) Else Exit Function
                     End If
 
                     File.Copy(mcSourceFile, mcTargetFile, True)
