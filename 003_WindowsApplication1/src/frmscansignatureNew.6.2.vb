@@ -199,7 +199,9 @@ Partial Public Class frmscansignatureNew
                     Dim strarray1() = Split(lcReturnStr, "~", , CompareMethod.Text)
                     If lcReturnStr.Substring(0, 2) <> "99" Then XtraMessageBox.Show(strarray1(0).Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK) : Exit Sub
                     XtraMessageBox.Show(lcReturnStr.Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK)
-                    AxImgMain.Image = Image.FromFile(lcFilePathSign)
+                    Using loImage As Image = Image.FromFile(lcFilePathSign)
+                        AxImgMain.Image = New Bitmap(loImage)
+                    End Using
                     If File.Exists(mcSignFileName) Then Kill(mcSignFileName)
                 End If
             End If
@@ -269,7 +271,9 @@ Partial Public Class frmscansignatureNew
                     Dim strarray1() = Split(lcReturnStr, "~", , CompareMethod.Text)
                     If lcReturnStr.Substring(0, 2) <> "99" Then XtraMessageBox.Show(strarray1(0).Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK) : Exit Sub
                     XtraMessageBox.Show(lcReturnStr.Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK)
-                    AxImgMain.Image = Image.FromFile(lcFilePathSign)
+                    Using loImage As Image = Image.FromFile(lcFilePathSign)
+                        AxImgMain.Image = New Bitmap(loImage)
+                    End Using
                     If File.Exists(mcSignFileName) Then Kill(mcSignFileName)
                 End If
             End If
