@@ -30,10 +30,10 @@ Partial Public Class frmscansignatureNew
             ' "nsdl" also match.
             If gcNsdlconnection = "Y" Then
                 If mcOptionSelectd = "NSDL" Then
-                    ' A missing folder only raises a warning. Processing carries on with the same
-                    ' path.
+                    ' A missing folder raises a warning and ends the import.
                     If Directory.Exists(gcLocalOutPutFolder & "\Sign\NSDL\bo") = False Then
                         XtraMessageBox.Show("File Path Not Found : " & gcLocalOutPutFolder & "\Sign\NSDL\bo")
+                        Exit Sub
                     End If
                     lcDpid = "Select tblnsdlcldetails.CDPID from tblnsdlcldetails where "
                     lcDpid = lcDpid & "ncommonclientnumber='" & mnClnumber & "' "
@@ -152,7 +152,7 @@ Partial Public Class frmscansignatureNew
 
             If gcCdslconnection = "Y" Then
                 If mcOptionSelectd = "CDSL" Then
-                    If Directory.Exists(gcLocalOutPutFolder & "\Sign\CDSL\BO") = False Then XtraMessageBox.Show("File Path Not Found : " & gcLocalOutPutFolder & "\Sign\CDSL\BO")
+                    If Directory.Exists(gcLocalOutPutFolder & "\Sign\CDSL\BO") = False Then XtraMessageBox.Show("File Path Not Found : " & gcLocalOutPutFolder & "\Sign\CDSL\BO") : Exit Sub
                     ldtNsdl = Nothing
                     lcDpid = "Select tblcdslcldetails.NDPID from tblcdslcldetails "
                     lcDpid = lcDpid & "where ncommonclientnumber='" & mnClnumber & "' "
@@ -211,6 +211,7 @@ Partial Public Class frmscansignatureNew
                 If mcOptionSelectd = "LD" Then
                     If Directory.Exists(gcLocalOutPutFolder & "\Sign\LD") = False Then
                         XtraMessageBox.Show("File Path Not Found : " & gcLocalOutPutFolder & "\Sign\LD")
+                        Exit Sub
                     End If
                     frmMenu.Cmdlg.Title = "Import Sign"
                     frmMenu.Cmdlg.Filter = "*.*|"
