@@ -377,12 +377,13 @@ Partial Public Class frmscansignatureNew
                 End If
             End If
             ' The arguments are: any device type, TIFF output, no forced device selection, the WIA
-            ' common UI shown, and no error on cancel. On cancel the result is Nothing, so
-            ' savefile raises and the Catch returns False.
+            ' common UI shown, and no error on cancel. On cancel the result is Nothing and
+            ' False is returned.
             Dim objImage As Object = objCD.ShowAcquireImage(WIA.WiaDeviceType.UnspecifiedDeviceType,
                           WIA.WiaImageIntent.UnspecifiedIntent,
                           WIA.WiaImageBias.MaximizeQuality,
                           WIA.FormatID.wiaFormatTIFF, False, True, False)
+            If objImage Is Nothing Then Exit Function
             objImage.savefile(copyFile)
 
             Dim lcFileSize As String = FileSize(copyFile)
