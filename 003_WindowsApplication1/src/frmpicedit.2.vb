@@ -79,8 +79,8 @@ Public Class frmpicedit
 
 #End Region
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
-        If Not IsNumeric(txtWidth.Text) OrElse Not IsNumeric(txtHight.Text) Then
-            MessageBox.Show("Enter a number for the width and the height.")
+        If Not IsNumeric(txtWidth.Text) OrElse Not IsNumeric(txtHight.Text) OrElse CInt(txtWidth.Text) < 1 OrElse CInt(txtHight.Text) < 1 Then
+            MessageBox.Show("Enter a number above zero for the width and the height.")
             Exit Sub
         End If
         Me.btnSave.Enabled = True
