@@ -428,4 +428,73 @@ Public Class ScanTests
         End Using
     End Sub
 
+    ''' <summary>Scan and import signature (L&amp;D), a client whose signature is kept on disk: answering No to the overwrite
+    ''' question keeps it, in the import (no copy over it) and in the scan (no scanner window); cancelling the scanner
+    ''' ends the scan without an error.</summary>
+    <Fact>
+    Public Sub ScanAndImportSignatureKeepsTheSignatureOnNoAndStopsOnCancel()
+        Dim menu = LoggedInMenu()
+        Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnuScanImportSign", Any).GetValue(menu)
+        Dim sign = Picture("imported.png")
+        Dim kept = CStr(Global_("gcLocalOutPutFolder")) & "\Sign\LD\14301.bmp"
+        Try
+            IO.Directory.CreateDirectory(CStr(Global_("gcLocalOutPutFolder")) & "\Sign\LD")
+            IO.File.WriteAllText(kept, "kept")
+            LoginTests.Answering(Sub() button.PerformClick())
+            Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmscansignatureNew")
+            Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
+            Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
+            CType(Field(f, "rdgrptypeofrecord"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 1
+            handler("rdgrptypeofrecord_Validated", EventArgs.Empty)
+            Field(f, "leActype").EditValue = 1
+            Quiet(Picking(Nothing, Sub() handler("btnRefresh_Click", EventArgs.Empty)))
+            grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
+            grid.FocusedColumn = grid.Columns("CLD")
+            Quiet(Picking(Nothing, Sub() handler("repCheckSelection_CheckStateChanged", EventArgs.Empty)))
+            OtherMastersTests.Doing(Sub() handler("btnImportSign_Click", EventArgs.Empty), DialogResult.No, file:=sign)
+            Assert.Equal("kept", IO.File.ReadAllText(kept))
+            Assert.Equal({"Signature already scanned, Overwrite ? "}, OtherMastersTests.Doing(Sub() handler("btnScanSignature_Click", EventArgs.Empty), DialogResult.No, file:=sign))
+            Assert.Equal("kept", IO.File.ReadAllText(kept))
+            IO.File.Delete(kept)
+            Assert.Equal({"Acquire image"}, OtherMastersTests.Doing(Sub() handler("btnScanSignature_Click", EventArgs.Empty)))
+        Finally
+            IO.File.Delete(kept)
+            ReportsTests.Execute("DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = 14301")
+            ReportsTests.Execute("UPDATE zensatro.tblclmast SET cldsignscanned = 'N' WHERE ncommonclientnumber = 14301")
+            For Each x In menu.MdiChildren
+                x.Dispose()
+            Next
+            button.Enabled = True
+            IO.Directory.Delete(IO.Path.GetDirectoryName(sign), True)
+        End Try
+    End Sub
+
+    ''' <summary>Picture edit (the upload screen's image editing) of a picture in a folder whose name has a dot: Apply
+    ''' writes the resized picture beside it; a size that is no number, or zero, is refused with a message.</summary>
+    <Fact>
+    Public Sub PictureEditResizesBesideTheSourceAndRefusesASizeThatIsNoNumber()
+        Dim photo = Picture("photo.jpg")
+        Dim folder = IO.Path.GetDirectoryName(photo) & ".v2"
+        IO.Directory.Move(IO.Path.GetDirectoryName(photo), folder)
+        Using f As New WindowsApplication1.frmpicedit()
+            Try
+                f.mcsourcefile = IO.Path.Combine(folder, "photo.jpg")
+                f.Show()
+                Application.DoEvents()
+                Dim apply = Sub() f.GetType().GetMethod("btnApply_Click", Any).Invoke(f, {Nothing, EventArgs.Empty})
+                CType(Field(f, "txtWidth"), Control).Text = "30"
+                Quiet(Picking(Nothing, apply))
+                Using resized = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(IO.Path.Combine(folder, "photo_resize.jpg"))))
+                    Assert.Equal(New Drawing.Size(30, 40), resized.Size)
+                End Using
+                For Each size In {"abc", "0"}
+                    CType(Field(f, "txtWidth"), Control).Text = size
+                    Assert.Equal({"Enter a number above zero for the width and the height."}, Picking(Nothing, apply))
+                Next
+            Finally
+                IO.Directory.Delete(folder, True)
+            End Try
+        End Using
+    End Sub
+
 End Class
