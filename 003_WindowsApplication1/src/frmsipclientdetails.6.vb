@@ -279,7 +279,7 @@ Public Class frmSIPclientDetails
                 If Not grvwSIPclientDet.GetRowCellValue(i, "OOWNCODE").ToString.Trim = "" Then
                     ' Only rows with a scrip code are checked, and a zero quantity stops the save
                     ' before any file is written.
-                    If grvwSIPclientDet.GetRowCellValue(i, "QUANTITY").ToString.Trim = " " Or grvwSIPclientDet.GetRowCellValue(i, "QUANTITY").ToString.Trim = 0 Then
+                    If grvwSIPclientDet.GetRowCellValue(i, "QUANTITY").ToString.Trim = "" OrElse grvwSIPclientDet.GetRowCellValue(i, "QUANTITY").ToString.Trim = 0 Then
                         XtraMessageBox.Show("Script Quantity should be more than 0", "ZENSATRO - frmsave")
                         Exit Sub
                     End If
@@ -294,6 +294,7 @@ Public Class frmSIPclientDetails
             End If
 
             GenerateFile()
+            If mfileScriptDetail = "" Then Exit Sub
             lcAns = XtraMessageBox.Show("Do You Want To Save", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNoCancel)
             'btn value for YES =6, no=7
             If lcAns = 6 Then
@@ -347,9 +348,8 @@ Public Class frmSIPclientDetails
 
                 Exit Sub
             ElseIf lcAns = 7 Then
-                ' On No the form stays in edit mode with the update action, even when the record
-                ' was being added.
-                mcUact = "U"
+                ' On No the form stays in edit mode; a record being added keeps the insert action.
+                If mcUact <> "I" Then mcUact = "U"
                 moLdcommFunc.LD_EnableChange(Me, True)
                 Exit Sub
             ElseIf lcAns = 2 Then
@@ -523,7 +523,7 @@ Public Class frmSIPclientDetails
 
                 lcSearchfiledList = "UCC Code§tblnachregentry.cucccode¥Backoffice Code§tblldcldetails.cowncode¥Client Name§tblclmast.cclientname¥Common Client Number§tblclmast.ncommonclientnumber¥Branch Code§tblldcldpbank.cbranchcode¥Region Code§tblldcldetails.crocode"
 
-                Dim objSearch As New frmCommonSearch
+                Using objSearch As New frmCommonSearch
 
                 With objSearch
                     pHelpon = ""
@@ -543,6 +543,7 @@ Public Class frmSIPclientDetails
                     ' search field list.
                     mnCommonClientnumber = CLng(arrstrSplit(3))
                 End With
+                End Using
             End If
         Catch ex As Exception
             CatchOperations(ex, Nothing)
@@ -591,6 +592,10 @@ Public Class frmSIPclientDetails
 
                 ' e.Cancel is not set, so a wrong code does not block leaving the box; focus is
                 ' only moved back to it.
+                ctxtClientname.Text = ""
+                ctxtBranchname.Text = ""
+                ctxtBranchregion.Text = ""
+                mnCommonClientnumber = 0
                 XtraMessageBox.Show("UCC Code does not exist in Nach Registration", "Invalid UCC Code")
                 ctxtUCCcode.Focus()
                 Exit Sub
@@ -645,7 +650,7 @@ Public Class frmSIPclientDetails
         Try
             Dim strfilePath As String = ""
             'cln input file
-            ltmstring = Format(Now(), "HHMMssss") & ".csv"
+            ltmstring = Format(Now(), "HHmmssss") & ".csv"
             ' Only the bare file name is kept here. Ftptransfer and the save procedure both
             ' receive this name, and the local path adds gcLocalOutPutFolder in front.
             mfileScriptDetail = "ScripDetail" & ltmstring
@@ -653,8 +658,8 @@ Public Class frmSIPclientDetails
 
             ' The leading backslash lets this be appended directly to gcLocalOutPutFolder.
             strfilePath = "\ScripDetail" & ltmstring
-            If System.IO.File.Exists(strfilePath) Then
-                Kill(strfilePath)
+            If System.IO.File.Exists(gcLocalOutPutFolder & strfilePath) Then
+                Kill(gcLocalOutPutFolder & strfilePath)
             End If
             Dim sw As New System.IO.StreamWriter(gcLocalOutPutFolder & strfilePath, False, System.Text.Encoding.Default)
 
@@ -694,6 +699,7 @@ Public Class frmSIPclientDetails
             sw.Close()
 
         Catch ex As Exception
+            mfileScriptDetail = ""
             CatchOperations(ex, Me)
         End Try
 
@@ -798,6 +804,7 @@ Public Class frmSIPclientDetails
                         grvwSIPclientDet.SetRowCellValue(MlngGridRow, "FIBSACCT", arSplit(1).ToString.Trim)
 
                     End If
+                    objScripMaster.Dispose()
                 End If
             End If
 
