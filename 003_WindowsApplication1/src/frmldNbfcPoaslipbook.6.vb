@@ -117,6 +117,8 @@ Partial Public Class frmldNbfcPoaslipbook
             End With
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            lcBrowse.Dispose()
         End Try
     End Sub
     Private Sub frmldNbfcPoaslipbook_frmDelete() Handles Me.frmDelete
@@ -266,7 +268,7 @@ Partial Public Class frmldNbfcPoaslipbook
     End Sub
     Private Sub OnSave()
         Try
-            If mcUact = "I" Then
+            If mcUact <> "D" Then
                 WaitForm.Instance("Saving...", Me) = True
             Else
                 WaitForm.Instance("Deleting...", Me) = True
@@ -348,6 +350,7 @@ Partial Public Class frmldNbfcPoaslipbook
                 DisplayRecords(lcValues(0).Trim, lcValues(1).Trim, lcValues(2).Trim)
                 dnFillDisplay.Position = loSearch.pnNetPosition
             End If
+            loSearch.Dispose()
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
@@ -491,7 +494,10 @@ Partial Public Class frmldNbfcPoaslipbook
             Dim lcresult As String = ""
             Dim lcStrSql As String = ""
             lcStrSql &= " Select tblnbfcpoaslipbook.cclientcode ,tblnbfcpoaslipbook.cfirmnumber,tblnbfcpoaslipbook.nbooknumber"
-            lcStrSql &= " From ldbo.tblnbfcpoaslipbook@cmldlink "
+            lcStrSql &= " From tblnbfcpoaslipbook@cmldlink,ldfibs@cmldlink "
+            lcStrSql &= " where tblnbfcpoaslipbook.cclientcode =ldfibs.oowncode"
+            lcStrSql &= " and tblnbfcpoaslipbook.cfirmnumber =ldfibs.firmnumber"
+            lcStrSql &= " order by cclientcode,nbooknumber,tblnbfcpoaslipbook.cfirmnumber "
             moDatatable = GetDataTable(lcStrSql)
             dnFillDisplay.DataSource = moDatatable.DefaultView
         Catch ex As Exception
@@ -575,12 +581,12 @@ Partial Public Class frmldNbfcPoaslipbook
         lcstrsql &= " From tblnbfcpoaslipbook@cmldlink,ldfibs@cmldlink "
         lcstrsql &= " where tblnbfcpoaslipbook.cclientcode =ldfibs.oowncode"
         lcstrsql &= " and tblnbfcpoaslipbook.cfirmnumber =ldfibs.firmnumber"
-        lcstrsql &= " order by cclientcode,nbooknumber "
+        lcstrsql &= " order by cclientcode,nbooknumber,tblnbfcpoaslipbook.cfirmnumber "
         Dim lcdata As DataTable = GetDataTable(lcstrsql)
         If Not (lcdata Is Nothing) Then
-            ' With no rows, the grid keeps its previous data source.
+            ' With no rows, the grid shows an empty table.
+            grConBookDetails.DataSource = lcdata
             If lcdata.Rows.Count > 0 Then
-                grConBookDetails.DataSource = lcdata
                 grvwBookDetails.OptionsBehavior.Editable = False
                 SetGridFeatures(grvwBookDetails)
                 ShowGridSummary(grvwBookDetails)
