@@ -676,6 +676,8 @@ Partial Public Class frmldNbfcPoaslipbook
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            If mysearch IsNot Nothing Then mysearch.Dispose()
         End Try
     End Sub
     Private Sub dnFillDisplay_ButtonClick(sender As Object, e As DevExpress.XtraEditors.NavigatorButtonClickEventArgs) Handles dnFillDisplay.ButtonClick
