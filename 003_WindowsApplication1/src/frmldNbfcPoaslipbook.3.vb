@@ -165,6 +165,7 @@ Partial Public Class frmldNbfcPoaslipbook
                 ' there.
                 dnFillDisplay.Position = frmSearch.pnNetPosition
             End If
+            frmSearch.Dispose()
         Catch ex As Exception
             ShowException(ex, Me)
         End Try
