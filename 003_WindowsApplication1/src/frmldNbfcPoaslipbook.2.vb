@@ -111,6 +111,8 @@ Partial Public Class frmldNbfcPoaslipbook
             End With
         Catch ex As Exception
             LD_MsgBox(ex, Me)
+        Finally
+            lcCallBrowse.Dispose()
         End Try
     End Sub
 
