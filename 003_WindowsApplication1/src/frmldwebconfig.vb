@@ -42,9 +42,8 @@ Public Class frmldwebconfig
         Dim lcDATAGROUP As String = ""
         Dim loDataTable As New DataTable
         Dim lcscreenname As String = ""
-        ' Edit is enabled even if the load then fails or finds no rows. The row count check in
-        ' Edit covers that case.
-        brcmdedit.Enabled = True
+        ' Edit stays off until the load succeeds and finds rows.
+        brcmdedit.Enabled = False
         Try
             If lesoftwaretype.Text.Trim = "" Then
                 XtraMessageBox.Show("Please select software type", "" & Me.Text)
@@ -54,11 +53,12 @@ Public Class frmldwebconfig
             ' EditValue is the lookup's "value" column, the XML file path.
             lcDATAGROUP = clsUtility.getldwebconfig(gg_softwaretype, 1, CStr(lesoftwaretype.EditValue), gcxmlFileName)
             loDataTable = ReadDataToTable(lcDATAGROUP, gcxmlFileName)
-            ' When no table comes back, nothing changes and the grid keeps whatever it showed
-            ' before.
+            ' When no table comes back, the grid keeps whatever it showed before, and Edit stays
+            ' off.
             If loDataTable IsNot Nothing Then
                 If loDataTable.Rows.Count > 0 Then
                     grconwebconfig.DataSource = loDataTable
+                    brcmdedit.Enabled = True
                     LD_grvwSettings(grvwwebconfig)
                     ' Editing stays off until Edit is pressed.
                     grvwwebconfig.OptionsBehavior.Editable = False
@@ -108,12 +108,12 @@ Public Class frmldwebconfig
 
     Private Sub brcmdsave_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brcmdsave.ItemClick
         Try
-            ' Must run before createsoftwarerelease, because it sets lcFILENAME. It writes the
-            ' file before the user answers the prompt below.
-            Call createlospecificationvarible()
             Dim ans As String = CStr(XtraMessageBox.Show("Do you want to save this/these record/s?", "Message Details: " & Me.Text, MessageBoxButtons.YesNoCancel))
             Select Case ans
                 Case vbYes
+                    ' Must run before createsoftwarerelease, because it sets lcFILENAME. It writes the
+                    ' file only after the user answers Yes.
+                    Call createlospecificationvarible()
                     If createsoftwarerelease(Path, lcFILENAME) = True Then
                         Dim lcMessage As New ArrayList
                         With lcMessage
@@ -159,11 +159,11 @@ Public Class frmldwebconfig
     End Sub
 
     Private Sub createlospecificationvarible()
+        Dim objStreamWriter As System.IO.StreamWriter = Nothing
         Try
             Dim loDataTable As New DataTable
             Dim lcReldate As String = ""
             Dim lcRecord As String
-            Dim objStreamWriter As System.IO.StreamWriter
             Dim lcpath As String = tpath()
             ' The file name is "webconfig" followed by tpath(), the timestamp and ".xml". The file
             ' is written under Path\Reports\.
@@ -173,14 +173,13 @@ Public Class frmldwebconfig
             ' False overwrites any file with the same name. Encoding.Default is the system ANSI
             ' code page.
             objStreamWriter = New System.IO.StreamWriter(Path & "\Reports\" & lcFILENAME, False, System.Text.Encoding.Default)
-            ' RowCount counts only the rows that pass the auto-filter row, so only those rows are
-            ' written.
-            For lnCtr = 0 To grvwwebconfig.RowCount - 1
+            ' Every row of the data source is written, whatever the filter currently shows.
+            For lnCtr = 0 To grvwwebconfig.DataController.ListSourceRowCount - 1
                 lcRecord = ""
                 ' Each line is key|desc|value| and ends with a trailing pipe.
-                lcRecord = lcRecord & grvwwebconfig.GetRowCellValue(lnCtr, "key").ToString.Trim & "|"
-                lcRecord = lcRecord & grvwwebconfig.GetRowCellValue(lnCtr, "desc").ToString.Trim & "|"
-                lcRecord = lcRecord & grvwwebconfig.GetRowCellValue(lnCtr, "value").ToString.Trim & "|"
+                lcRecord = lcRecord & grvwwebconfig.GetListSourceRowCellValue(lnCtr, "key").ToString.Trim & "|"
+                lcRecord = lcRecord & grvwwebconfig.GetListSourceRowCellValue(lnCtr, "desc").ToString.Trim & "|"
+                lcRecord = lcRecord & grvwwebconfig.GetListSourceRowCellValue(lnCtr, "value").ToString.Trim & "|"
                 objStreamWriter.WriteLine(lcRecord)
             Next lnCtr
             ' Written after the loop, so it is always the last line of the file.
@@ -188,7 +187,9 @@ Public Class frmldwebconfig
             objStreamWriter.Close()
             CCMService.Common.Logger.WriteLog(CType(5, CCMService.Common.LogCategory), "Create Web Config to .xml Completed: " & Now.ToString("yyyy-MM-dd HH:mm:ss.fff"))
         Catch ex As Exception
-            Dim ans = XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
+        Finally
+            If objStreamWriter IsNot Nothing Then objStreamWriter.Close()
         End Try
     End Sub
 
