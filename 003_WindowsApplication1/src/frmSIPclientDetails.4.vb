@@ -67,7 +67,7 @@ Partial Public Class frmSIPclientDetails
                     mcSQL &= SelectDbSyntax(" AND ROWNUM <=1", " LIMIT 1")
                 End If
                 mcsearchfield = "UCC_Code, CLIENT_COMPANY, BRANCH_NAME,BRANCH_CODE,uni_id"
-                Dim oPickform As New frmCommonSearch
+                Using oPickform As New frmCommonSearch
                 With oPickform
                     ' The shared search criteria are cleared so that the search form does not
                     ' reuse an earlier filter.
@@ -86,6 +86,7 @@ Partial Public Class frmSIPclientDetails
                     CType(sender, Object).text = SearchRetStringArray(0)
                     gblGBL_UNIC_ID = SearchRetStringArray(3)
                 End With
+                End Using
             End If
         Catch ex As Exception
             DisplayError(ex, Nothing)
