@@ -111,6 +111,7 @@ Partial Public Class frmSIPclientDetails
                             grvwSIPclientDet.SetRowCellValue(RN, "NSDL_NAME", pcSearchCodeArr(1).ToString.Trim)
 
                         End If
+                        FrmSearchData.Dispose()
                     End If
             End Select
 
