@@ -143,6 +143,9 @@ Partial Public Class frmSIPclientDetails
                 mcowncode = dttable.Rows(0).Item("BRNCH_DESC").ToString.Trim
                 gblGBL_UNIC_ID = dttable.Rows(0).Item("uni_id").ToString.Trim
             Else
+                ctxtClientname.Text = ""
+                ctxtBranchname.Text = ""
+                ctxtBranchregion.Text = ""
                 Dim dr As DialogResult
                 dr = DevExpress.XtraEditors.XtraMessageBox.Show("Client Code Does not exists in Cammas.Re-enter...", "Input Error")
                 ctxtUCCcode.Focus()
