@@ -243,6 +243,7 @@ Partial Public Class frmMenu
         Dim myform As New frmFileExport
         myform.Text = "MY EXCEL"
         Dim dlgResult As DialogResult = myform.ShowDialog(Me)
+        myform.Dispose()
     End Sub
     Private Sub mnuNSDLPOAmod_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuNSDLPOAmod.ItemClick
         If pcType = "Euser" Then
