@@ -108,6 +108,7 @@ Partial Public Class frmSetupAccounts
 
             If cf.LD_EmailCheck(ctxtEmailID.Text, False) = False Then
                 Dim dialog As DialogResult = XtraMessageBox.Show("Invalid EMail ID", CAPTION, MessageBoxButtons.OK)
+                e.Cancel = True
                 Dim blnFocus As Boolean = ctxtEmailID.Focus()
                 cf = Nothing
                 Exit Sub
