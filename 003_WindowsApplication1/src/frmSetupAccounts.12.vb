@@ -120,15 +120,14 @@ Partial Public Class frmSetupAccounts
         End Try
     End Sub
     ''' <summary>
-    ''' A blank or all-space GST number is accepted. Otherwise the length check runs on the
-    ''' untrimmed text, so leading or trailing spaces count toward the 15. For example, "ABC" (3)
-    ''' warns, while any 15 or more characters pass, because no upper limit is checked.
+    ''' A blank or all-space GST number is accepted. Otherwise the trimmed text must be exactly 15
+    ''' characters long. For example, "ABC" (3) warns.
     ''' </summary>
     Private Sub ctxtgstnumber_Validated(sender As Object, e As EventArgs) Handles ctxtgstnumber.Validated
         If ctxtgstnumber.Text.Trim() = "" Then
             Exit Sub
         Else
-            If ctxtgstnumber.Text.Length < 15 Then
+            If ctxtgstnumber.Text.Trim().Length <> 15 Then
                 Dim b As DialogResult = XtraMessageBox.Show(utilclass.GetStringValue, "GST Number", MessageBoxButtons.[OK], MessageBoxIcon.Error)
                 Dim B111 As Boolean = ctxtgstnumber.Focus()
                 Exit Sub
