@@ -779,6 +779,7 @@ Partial Public Class frmldNbfcPoaslipbook
                 lc_result = loclass.GetRecord(lc_strsql)
                 If Not (lc_result = "") Then
                     XtraMessageBox.Show("Book No. already Used for this no", Me.Text)
+                    e.Cancel = True
                     ctxtBookNo.Focus()
                     Exit Sub
                 End If
