@@ -325,6 +325,40 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
+    ''' <summary>The NBFC POA slip book's navigator lists the books in the grid's order, so Next after a clicked grid row
+    ''' shows the grid's next book; and once the last book is deleted the grid lists none.</summary>
+    <Fact>
+    Public Sub NbfcPoaSlipBookNavigatorFollowsTheGridAndTheGridEmptiesAfterTheLastDelete()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        ' Stored out of the grid's order: book 9 before book 8.
+        PoaRows("insert into ldbo.tblnbfcpoaslipbook values ('1', 2026, '2601', 'CDSL', 9, 201, 250, 5, 50), ('1', 2026, '2601', 'CDSL', 8, 101, 150, 5, 50)")
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "mnuldNbfcPoaslipmast", "frmldNbfcPoaslipbook", shown)
+            Dim books As DevExpress.XtraGrid.Views.Grid.GridView = PoaMember(screen, "grvwBookDetails")
+            Dim navigator As DevExpress.XtraEditors.DataNavigator = PoaMember(screen, "dnFillDisplay")
+            Dim clickRow = Sub(row As Integer)
+                               books.FocusedRowHandle = row
+                               PoaReplying("OK", Sub() screen.GetType().GetMethod("grvwBookDetails_RowCellClick", PoaAny).Invoke(screen, {books, Nothing}))
+                           End Sub
+            Assert.Equal({"8", "9"}, Enumerable.Range(0, books.RowCount).Select(Function(r) CStr(books.GetRowCellValue(r, "Book No"))))
+            clickRow(0)
+            Assert.Equal("8", PoaMember(screen, "ctxtBookNo").Text)
+            PoaReplying("OK", Sub() navigator.Buttons.DoClick(navigator.Buttons.Next))
+            Assert.Equal("9", PoaMember(screen, "ctxtBookNo").Text)
+
+            Assert.Contains(PoaClick(screen, "Delete", "Yes"), Function(m) m.EndsWith("Slip Book Deleted Successfully"))
+            clickRow(0)
+            Assert.Equal("8", PoaMember(screen, "ctxtBookNo").Text)
+            Assert.Contains(PoaClick(screen, "Delete", "Yes"), Function(m) m.EndsWith("Slip Book Deleted Successfully"))
+            Assert.Equal(0, PoaRows("select 1 from ldbo.tblnbfcpoaslipbook where cclientcode = '2601'").Rows.Count)
+            Assert.Equal(0, books.RowCount)
+        Finally
+            PoaLeave(menu, "mnuldNbfcPoaslipmast")
+            PoaRows("delete from ldbo.tblnbfcpoaslipbook where cclientcode = '2601'")
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the NSDL POA master adds, finds and deletes a POA id through the service's host.</summary>
     <Fact>
     Public Sub NsdlPoaMasterSavesFindsAndDeletesThroughTheServiceOnABranchLogin()
