@@ -515,7 +515,7 @@ Public Class frmcipscorebranchmaster
     Private Sub GrConMain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrConMain.Click
         Dim lnPos As Integer
         lnPos = GrVwMain.GetFocusedDataSourceRowIndex
-        If lnPos > 0 And mCucat <> "I" And mCucat <> "U" Then
+        If lnPos >= 0 And mCucat <> "I" And mCucat <> "U" Then
             Me.DNFillDisplay.Position = GrVwMain.GetFocusedDataSourceRowIndex
             DisplayRecords(moDataTable.Rows(lnPos).Item(0).ToString, moDataTable.Rows(lnPos).Item(1).ToString)
         End If
