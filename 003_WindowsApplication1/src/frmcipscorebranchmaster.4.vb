@@ -164,8 +164,9 @@ Partial Public Class frmcipscorebranchmaster
 
     Private Sub GrVwMain_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles GrVwMain.FocusedRowChanged
         Dim mFocus As Integer = GrVwMain.GetFocusedDataSourceRowIndex()
-        ' A negative index means no data row has focus, so nothing is shown.
-        If mFocus < 0 Then
+        ' A negative index means no data row has focus, so nothing is shown; nor is a row shown
+        ' over the values of an add or edit.
+        If mFocus < 0 Or mToolbarsave = "A" Or mToolbarsave = "E" Then
         Else
             DNFillDisplay.Position = mFocus
             displaydata(mDataTable.Rows(mFocus).Item(0).ToString, mDataTable.Rows(mFocus).Item(1).ToString)
