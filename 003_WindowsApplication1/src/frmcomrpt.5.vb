@@ -192,15 +192,19 @@ Partial Public Class frmcomrpt
 
 
                 ' If no data came back, or the data has zero rows, there is nothing to print, so
-                ' the handler ends here.
+                ' the handler clears the wait message, says so and ends here.
                 If ppdtReport Is Nothing Then
                     ppdtReport = Nothing
                     Me.Cursor = System.Windows.Forms.Cursors.Arrow
+                    WaitForm.Instance.RunMessage(clsMessage.Common.Processing) = False
+                    XtraMessageBox.Show("No data found.", Me.Text)
                     Exit Sub
                 Else
                     If ppdtReport.Rows.Count <= 0 Then
                         ppdtReport = Nothing
                         Me.Cursor = System.Windows.Forms.Cursors.Arrow
+                        WaitForm.Instance.RunMessage(clsMessage.Common.Processing) = False
+                        XtraMessageBox.Show("No data found.", Me.Text)
                         Exit Sub
                     End If
                 End If
