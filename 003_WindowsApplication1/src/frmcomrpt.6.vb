@@ -94,7 +94,7 @@ Partial Public Class frmcomrpt
                     strsql = strsql & " a.c_date between " & xdgview_check & ddpFromdate.Text & xdgview_check3 & ddpTodate.Text & xdgview_check2
                     strsql += "))"
                 Case 16
-                    strsql = strsql & "select a.c_vrno,a.c_date,a.c_noref, sum(a.c_amt) c_amt,d.user_idno,d.last_upd_date from os_receipt a ,os_invhead b,msahead c ,msadetail d where a.c_No=b.cl_noref and b.inv_no=c.inv_no and c.vr_date=d.vr_date and d.inv_sr_no=0 and"
+                    strsql = strsql & "select a.c_vrno,a.c_date,a.c_noref, sum(a.c_amt) c_amt,d.user_idno,d.last_upd_date from os_receipt a ,os_invhead b,msahead c ,msadetail d where a.c_No=b.cl_noref and b.inv_no=c.inv_no and c.vr_no=d.vr_no and c.vr_date=d.vr_date and d.inv_sr_no=0 and"
                     strsql = strsql & " a.c_date between " & xdgview_check & ddpFromdate.Text & xdgview_check1 & ddpTodate.Text & xdgview_check2
                     strsql += "))"
                 Case 17
