@@ -197,6 +197,8 @@ Partial Public Class frmcomrpt
             Exit Sub
         Catch ex As Exception
             ShowError(ex, Me)
+        Finally
+            WaitForm.Instance.Visible = False
         End Try
     End Sub
 #End Region
