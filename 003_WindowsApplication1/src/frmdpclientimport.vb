@@ -48,7 +48,7 @@ Public Class frmDPClientImport
                 Message = Message & "'' AS ERROR_MESSAGE, "
                 Message = Message & "'' AS ERROR_CODE, "
                 Message = Message & "'' AS ERROR_HELP, "
-                Message = Message & "a.Client_bo_id, b.entity_name, "
+                Message = Message & "0 AS ""Option"", a.Client_bo_id AS ""Client BO ID"", b.entity_name AS ""Client Name"", "
                 ' The SQL block comment opened here and closed at FROM hides the four enc columns,
                 ' so the query returns only the columns up to recid.
                 Message = Message & "'' as recid /*, "
@@ -87,7 +87,7 @@ Public Class frmDPClientImport
                 Message = Message & "'' AS ERROR_MESSAGE, "
                 Message = Message & "'' AS ERROR_CODE, "
                 Message = Message & "'' AS ERROR_HELP, "
-                Message = Message & "a.Client_bo_id, b.entity_name, "
+                Message = Message & "0 AS ""Option"", a.Client_bo_id AS ""Client BO ID"", b.entity_name AS ""Client Name"", "
                 Message = Message & "'' as recid /*, "
                 Message = Message & "'' as enckey, "
                 Message = Message & "'' as encaeskey, "
@@ -114,7 +114,7 @@ Public Class frmDPClientImport
             End If
             WaitForm.Instance("SHOW", Nothing) = False
         Catch ex As Exception
-
+            WaitForm.Instance("SHOW", Nothing) = False
             LogException(ex, Me)
 
         End Try
