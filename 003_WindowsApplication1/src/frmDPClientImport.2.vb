@@ -76,6 +76,7 @@ Public Class frmDPClientImport
             End If
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             CatchOperations(ex, Me)
         End Try
     End Sub
