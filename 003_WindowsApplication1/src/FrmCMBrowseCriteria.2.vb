@@ -58,17 +58,16 @@ Public Class FrmCMBrowseCriteria
                         If Me.grVwSelect.GetRowCellValue(int, "CFILTERVALUE1").ToString.Trim = "" Then Continue For
                     End If
                     ' Date rows compare by whole day, since to_char/to_date with dd/mm/yyyy drops
-                    ' the time part. Only the first 10 characters of the value are used, so its
-                    ' text must start with the date in dd/mm/yyyy layout. Shorter text throws and
-                    ' ends in the handler.
+                    ' the time part. The value is read as a date and written in dd/mm/yyyy layout;
+                    ' text that is no date throws and ends in the handler.
                     If Me.grVwSelect.GetRowCellValue(int, "CDATATYPE").ToString.Trim = "D" Then
                         If Me.grVwSelect.GetRowCellValue(int, "CCONDITION").ToString.Trim = "=" Then
-                            lcCondFilter = lcCondFilter & " and to_date(to_char(" & Me.grVwSelect.GetRowCellValue(int, "CTABLENAME").ToString.Trim & "." & Me.grVwSelect.GetRowCellValue(int, "CCOLUMNNAME").ToString.Trim & ",'dd/mm/yyyy'),'dd/mm/yyyy')=to_date('" & Me.grVwSelect.GetRowCellValue(int, "CFILTERVALUE1").ToString.Trim.Substring(0, 10).Replace("'", "''") & "','dd/mm/yyyy')"
+                            lcCondFilter = lcCondFilter & " and to_date(to_char(" & Me.grVwSelect.GetRowCellValue(int, "CTABLENAME").ToString.Trim & "." & Me.grVwSelect.GetRowCellValue(int, "CCOLUMNNAME").ToString.Trim & ",'dd/mm/yyyy'),'dd/mm/yyyy')=to_date('" & CDate(Me.grVwSelect.GetRowCellValue(int, "CFILTERVALUE1")).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy')"
                         ElseIf Me.grVwSelect.GetRowCellValue(int, "CCONDITION").ToString.Trim = "between" Then
-                            lcCondFilter = lcCondFilter & " and to_date(to_char(" & Me.grVwSelect.GetRowCellValue(int, "CTABLENAME").ToString.Trim & "." & Me.grVwSelect.GetRowCellValue(int, "CCOLUMNNAME").ToString.Trim & ",'dd/mm/yyyy'),'dd/mm/yyyy') between to_date('" & Me.grVwSelect.GetRowCellValue(int, "CFILTERVALUE1").ToString.Trim.Substring(0, 10).Replace("'", "''") & "','dd/mm/yyyy') and to_date('" & Me.grVwSelect.GetRowCellValue(int, "CFILTERVALUE2").ToString.Trim.Substring(0, 10).Replace("'", "''") & "','dd/mm/yyyy')"
+                            lcCondFilter = lcCondFilter & " and to_date(to_char(" & Me.grVwSelect.GetRowCellValue(int, "CTABLENAME").ToString.Trim & "." & Me.grVwSelect.GetRowCellValue(int, "CCOLUMNNAME").ToString.Trim & ",'dd/mm/yyyy'),'dd/mm/yyyy') between to_date('" & CDate(Me.grVwSelect.GetRowCellValue(int, "CFILTERVALUE1")).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy') and to_date('" & CDate(Me.grVwSelect.GetRowCellValue(int, "CFILTERVALUE2")).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy')"
                         ElseIf Me.grVwSelect.GetRowCellValue(int, "CCONDITION").ToString.Trim = "Like" Then
                             ' For a date, Like builds the same whole-day equality as '='.
-                            lcCondFilter = lcCondFilter & " and to_date(to_char(" & Me.grVwSelect.GetRowCellValue(int, "CTABLENAME").ToString.Trim & "." & Me.grVwSelect.GetRowCellValue(int, "CCOLUMNNAME").ToString.Trim & ",'dd/mm/yyyy'),'dd/mm/yyyy') = to_date('" & Me.grVwSelect.GetRowCellValue(int, "CFILTERVALUE1").ToString.Trim.Substring(0, 10).Replace("'", "''") & "','dd/mm/yyyy')"
+                            lcCondFilter = lcCondFilter & " and to_date(to_char(" & Me.grVwSelect.GetRowCellValue(int, "CTABLENAME").ToString.Trim & "." & Me.grVwSelect.GetRowCellValue(int, "CCOLUMNNAME").ToString.Trim & ",'dd/mm/yyyy'),'dd/mm/yyyy') = to_date('" & CDate(Me.grVwSelect.GetRowCellValue(int, "CFILTERVALUE1")).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/mm/yyyy')"
                         End If
                     Else
                         If Me.grVwSelect.GetRowCellValue(int, "CCONDITION").ToString.Trim = "=" Then
