@@ -110,6 +110,7 @@ Public Class FrmCMBrowseCriteria
                 .pcBrowseInputString = pcBrowseInputString
                 .ShowDialog(Me)
             End With
+            frm.Dispose()
             ' An empty return means nothing was picked. This form stays open so the criteria can
             ' be changed and OK pressed again.
             If frm.pcBrowRetString = String.Empty Then
