@@ -65,15 +65,18 @@ Public Class BranchTerminalTests
         End Try
     End Sub
 
-    ''' <summary>Runs the action, answering Yes to the questions the screen asks and OK to its messages; gives their captions.</summary>
-    Private Shared Function AnsweringYes(action As Action) As List(Of String)
+    ''' <summary>Runs the action, answering Yes to the questions the screen asks and OK to its messages; gives their captions.
+    ''' The first question that holds cancelFirst is answered Cancel.</summary>
+    Private Shared Function AnsweringYes(action As Action, Optional cancelFirst As String = Nothing) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).ToList()
                                    If Not f.Modal Then Continue For
                                    shown.Add(f.Text & "::" & Texts(f))
-                                   Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                   Dim answer = "Yes"
+                                   If cancelFirst IsNot Nothing AndAlso Texts(f).Contains(cancelFirst) Then answer = "Cancel" : cancelFirst = Nothing
+                                   Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = answer)
                                    If yes IsNot Nothing Then yes.PerformClick() Else f.Close()
                                Next
                            End Sub
@@ -244,6 +247,28 @@ Public Class BranchTerminalTests
     Public Sub CipScoresOfABranchAreSavedModifiedAndDeleted()
         LogIn("mnuCIPScoreBranchMaster")
         CipScoresSavedModifiedAndDeleted()
+    End Sub
+
+    ''' <summary>Issue 112: a save answered Cancel keeps the add going, and the next save adds the scores (not an abandoned
+    ''' action, which the procedure refuses).</summary>
+    <Fact>
+    Public Sub CipScoresAreSavedAfterASaveAnsweredCancel()
+        LogIn("mnuCIPScoreBranchMaster")
+        Dim shown = AnsweringYes(Sub()
+                                     Dim menu As New WindowsApplication1.frmMenu()
+                                     menu.Show()
+                                     Dim screen = OpenFromMenu(menu, "mnuCIPScoreBranchMaster")
+                                     Toolbar(screen, "Add")
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leage").EditValue = "N"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "lebranchtype").EditValue = "HO"
+                                     Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leDestBranchType").EditValue = "HO"
+                                     Toolbar(screen, "Save")
+                                     Toolbar(screen, "Save")
+                                     Toolbar(screen, "Delete")
+                                     screen.Dispose()
+                                     menu.Hide()
+                                 End Sub, cancelFirst:="Do You Want To Save")
+        Assert.True(shown.Any(Function(m) m.EndsWith("::Record Saved Successfully")), String.Join(vbLf, shown))
     End Sub
 
     Private Shared Sub CipScoresSavedModifiedAndDeleted()
