@@ -428,14 +428,21 @@ Public Class ReportsTests
     End Sub
 
     ''' <summary>Account Accepted's first button shows the wait window with the text it gives it (ProgressPanel1.Description)
-    ''' and runs its query, which names another program's voucher tables (mgrahead): the database's error.</summary>
+    ''' and runs its query, which names another program's voucher tables (mgrahead): the database's error, after which the
+    ''' wait window goes (issue 112).</summary>
     <Fact>
     Public Sub ReportCriteriaScreensFirstButtonShowsTheWaitWindowAndRunsItsQuery()
         Using menu = LoggedInMenu()
             Dim screen = Open(Of WindowsApplication1.frmcomrpt)(menu, "mnuutireport1")
             Try
-                Dim shown = OtherMastersTests.Doing(Sub() CType(Member(screen, "btncriteria"), DevExpress.XtraEditors.SimpleButton).PerformClick())
-                Assert.Contains("Executing Please wait ....", Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Where(Function(f) f.Visible).Select(Function(f) f.Caption))
+                Dim waiting As New List(Of String)
+                Dim shown = OtherMastersTests.Doing(Sub() CType(Member(screen, "btncriteria"), DevExpress.XtraEditors.SimpleButton).PerformClick(),
+                                                    first:=Function(f)
+                                                               waiting.AddRange(Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)().Where(Function(w) w.Visible).Select(Function(w) w.Caption))
+                                                               Return False
+                                                           End Function)
+                Assert.Contains("Executing Please wait ....", waiting)
+                Assert.DoesNotContain(Application.OpenForms.OfType(Of WindowsApplication1.WaitForm)(), Function(f) f.Visible)
                 Assert.Contains(shown, Function(m) m.Contains("from mgrahead"))
             Finally
                 WindowsApplication1.WaitForm.Instance() = False
