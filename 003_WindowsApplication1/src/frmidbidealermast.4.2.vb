@@ -121,7 +121,7 @@ Partial Public Class frmidbidealermast
                 ' deliberately carries an empty value after its final separator.
                 .Add("oresult¥O¥C¥")
                 ' Sends whatever action code mCucat holds at save time: "U" after Edit, "R" after
-                ' Refresh, "X" after a declined or cancelled save, "I" for a new entry.
+                ' Refresh, "X" after a cancelled save, "I" for a new entry.
                 .Add("iuact¥I¥C¥" & mCucat)
                 .Add("icdealercode¥I¥C¥" & ctxtDealerCode.Text.Trim)
                 .Add("icdealername¥I¥C¥" & ctxtDealerName.Text.Trim)
@@ -180,10 +180,9 @@ Partial Public Class frmidbidealermast
 
         ElseIf lsMessage = Windows.Forms.DialogResult.No Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' This must run before mCucat is overwritten below. The dealer code stays editable
-            ' only when the declined save was for a new entry.
+            ' The dealer code stays editable only when the declined save was for a new entry. The
+            ' mode is kept so the next save still adds or edits.
             ctxtDealerCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
 
         ElseIf lsMessage = Windows.Forms.DialogResult.Cancel Then
             ' Cancel discards the edit: the form is cleared, the list reloaded and the first
