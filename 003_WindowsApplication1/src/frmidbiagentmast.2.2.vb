@@ -275,12 +275,9 @@ Partial Public Class frmidbiagentmast
             End If
         ElseIf mnResult = DialogResult.No Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' Reads the mode before the next line overwrites it. The agent code stays editable
-            ' only for a new record.
+            ' The agent code stays editable only for a new record. The mode is kept, so the next
+            ' save still adds or edits and the Leave check on the name still runs.
             Me.ctxtAgentCode.Enabled = IIf(mCucat = "I", True, False)
-            ' "X" is neither "I" nor "U", so the Leave check on the name no longer runs after
-            ' this.
-            mCucat = "X"
         ElseIf mnResult = DialogResult.Cancel Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
