@@ -216,10 +216,9 @@ Partial Public Class frmidbidstmast
             DNFillDisplay.Enabled = True
         ElseIf lcAnswer = 7 Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' This reads mCucat before the next line overwrites it, so the code box is reopened
-            ' only when the pending action was "I".
+            ' The code box is reopened only when the pending action is "I". The mode is kept so
+            ' the next save still adds or edits.
             ctxtDSTCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf lcAnswer = 2 Then
             mCucat = "X"
             moLdcommFunc.LD_ClearControls(Me)
