@@ -102,10 +102,9 @@ Partial Public Class frmidbidsamast
             End If
         ElseIf pcAns = Windows.Forms.DialogResult.No Then
             oCommon.LD_EnableChange(Me, True)
-            ' This must run before the mode is reset below. The code box stays editable only when
-            ' the mode was gc_StrEdit.
+            ' The code box stays editable only when the mode is gc_StrEdit. The mode is kept so
+            ' the next save still sends it.
             ctxtDSACode.Enabled = IIf(pcCurSaveMode = gc_StrEdit, True, False)
-            pcCurSaveMode = gc_StrNull
         ElseIf pcAns = Windows.Forms.DialogResult.Cancel Then
             pcCurSaveMode = gc_StrNull
             oCommon.LD_ClearControls(Me)
