@@ -179,7 +179,7 @@ Partial Public Class frmidbidealermast
     ''' </summary>
     Private Sub frmidbidealermast_frmBrowse() Handles Me.frmBrowse
         Dim lcquery As String
-        Dim FrmCommonBrowse As New FrmCommonBrowse
+        Using FrmCommonBrowse As New FrmCommonBrowse
         lcquery = ""
         lcquery = lcquery & " Select tblidbidealer.cDealercode as ""Dealer Code"", tblidbidealer.cDealername as ""Dealer Name"", "
         lcquery = lcquery & " tblidbidealer.cRegioncode as ""Region Code"",tblidbiregion.CREGIONNAME as ""Region Name"", "
@@ -221,6 +221,7 @@ Partial Public Class frmidbidealermast
                 DNFillDisplay.Position = .pnNetPosition
             End If
         End With
+        End Using
     End Sub
 
     Private Sub frmidbidealermast_frmDelete() Handles Me.frmDelete
