@@ -219,7 +219,7 @@ Public Class frmidbicitymast
     End Sub
 
     Private Sub frmNORBENOCityMast_frmBrowse() Handles Me.frmBrowse
-        Dim frmBrow As FrmCommonBrowse = New FrmCommonBrowse
+        Using frmBrow As FrmCommonBrowse = New FrmCommonBrowse
         Dim enqcustom As String
         enqcustom = ""
         enqcustom = enqcustom & " Select tblNORBENOCity.cCityCode as ""City-Code"",tblNORBENOCity.cCityName as ""City Name"", "
@@ -243,6 +243,7 @@ Public Class frmidbicitymast
             DNFillDisplay.Position = .pnNetPosition
             grVwNORBENOCityMaster.FocusedRowHandle = .pnNetPosition
         End With
+        End Using
     End Sub
 
     Private Sub frmNORBENOCityMast_frmDelete() Handles Me.frmDelete
