@@ -45,7 +45,7 @@ Partial Public Class frmidbiagentmast
     End Sub
 
     Private Sub brMnuHelp_Click() Handles Me.HelpItemClick
-        Dim brBrowseForm As New FrmCommonBrowse()
+        Using brBrowseForm As New FrmCommonBrowse()
         Dim brbrows As String = ""
         ' LEFT JOINs keep agents whose region, branch, city, leader or category has no match, with
         ' a null name for the missing one. The second join on NORBENO_AG_MAST reads the team
@@ -96,6 +96,7 @@ Partial Public Class frmidbiagentmast
             DNFillDisplay.Position = .pnNetPosition
         End With
 
+        End Using
     End Sub
 
     Private Sub brMnuSave_Click() Handles Me.SaveItemClick
