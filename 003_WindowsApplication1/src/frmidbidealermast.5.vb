@@ -37,7 +37,7 @@ Partial Public Class frmidbidealermast
     ''' changes the query text.
     ''' </summary>
     Private Sub FillNavigator() Handles Me.BrowseClicked
-        Dim objBrowse As New FrmCommonBrowse()
+        Using objBrowse As New FrmCommonBrowse()
         Dim strBrowsequery As String = ""
         strBrowsequery += omsg(5000338)
         strBrowsequery += omsg(5000532)
@@ -89,6 +89,7 @@ Partial Public Class frmidbidealermast
             DNFillDisplay_Fill(objBrowse.pcBrowRetString)
             Me.DNFillDisplay.Position = CInt(.pnNetPosition)
         End With
+        End Using
     End Sub
 
     Private Sub AddButtonClick() Handles Me.SaveClicked
