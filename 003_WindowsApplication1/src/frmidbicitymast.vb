@@ -228,7 +228,7 @@ Public Class frmidbicitymast
     End Sub
 
     Private Sub SearchSub() Handles Me.pubSearchFunction
-        Dim l_frmCommonBrowse As New FrmCommonBrowse
+        Using l_frmCommonBrowse As New FrmCommonBrowse
         Dim lcQuery As String = ""
 
         lcQuery = lcQuery + "select CCD_code NORBENO_city_code, CCD_name city_name,"
@@ -262,6 +262,7 @@ Public Class frmidbicitymast
 
         End With                                            'ENd OF COMMON Browse
 
+        End Using
     End Sub
     Private Sub DeleteSub() Handles Me.pubDeleteFunction
         Dim pclcommoncode As String
