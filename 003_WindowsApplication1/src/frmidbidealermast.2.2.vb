@@ -42,8 +42,7 @@ Partial Public Class frmidbidealermast
     ''calling Toolbar
     Private Sub frmidbidealermast_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = Chr(Keys.Escape) Then
-            ' mCucat is set before the event is raised so the refresh handler sees "R".
-            mCucat = "R"
+            ' The refresh handler sets mCucat to "R" only after confirmation.
             RaiseEvent frmRefresh()
         End If
     End Sub
