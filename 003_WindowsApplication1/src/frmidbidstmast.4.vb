@@ -48,9 +48,8 @@ Partial Public Class frmidbidstmast
                 .Add(Constants.Param + "Phonenumber" + ctxtPhonenumber.Text.Trim)
                 .Add(Constants.Param + "Faxnumber" + ctxtFaxnumber.Text.Trim)
                 .Add(Constants.Param + "mobileNumber" + ctxtMobileNumber.Text.Trim)
-                ' With Option Compare Text, "YES" matches regardless of case. Any other check-box
-                ' text sends "N".
-                .Add(Constants.Param + "SendSMS" & IIf(chkSendSMS.Text.ToString = "YES", "Y", "N"))
+                ' A checked box sends "Y", an unchecked one "N".
+                .Add(Constants.Param + "SendSMS" & IIf(chkSendSMS.Checked, "Y", "N"))
                 .Add(Constants.Param + "emailID" + ctxtEmailID.Text.Trim)
                 .Add(Constants.Param + "contactPerson" + ctxtContactPerson.Text.Trim)
                 .Add(Constants.Param + "CityCode" + leCityCode.Text.Trim)
