@@ -28,9 +28,9 @@ Partial Public Class frmidbidstmast
     End Sub
 
     Private Sub frmidbidstmast_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Chr(27) is the Escape key. It switches mCucat to "R" and runs the refresh handler.
+        ' Chr(27) is the Escape key. It runs the refresh handler, which sets mCucat to "R" only
+        ' after confirmation.
         If e.KeyChar = Chr(27) Then
-            mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
