@@ -404,6 +404,7 @@ Public Class frmidbicitymast
             End If
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
+            mCucat = "X"
             DNFillDisplay.Enabled = True
             grVwNORBENOCityMaster.MoveLast()
             DNFillDisplay.Position = grVwNORBENOCityMaster.FocusedRowHandle
