@@ -213,6 +213,7 @@ Partial Public Class frmidbidstmast
             DisplayRecords(ctxtDSTCode.Text)
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
+            mCucat = "X"
             DNFillDisplay.Enabled = True
         ElseIf lcAnswer = 7 Then
             moLdcommFunc.LD_EnableChange(Me, True)
