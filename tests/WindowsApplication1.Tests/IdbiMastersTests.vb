@@ -84,35 +84,6 @@ Public Class IdbiMastersTests
         End Try
     End Sub
 
-    ''' <summary>Issue 112: Save answered No goes back to the new entry in add mode, so Save answered Yes then adds it
-    ''' (the mode was lost to "X" or taken for a change).</summary>
-    <Theory>
-    <InlineData("mnuNorbenoFranchisee", "frmidbifranchiseemast", "ctxtFranchiseeCode", "ctxtFranchiseeName", "tblidbifranchisee", "cfranchiseecode", "FRN", "Noronha", "leRegionCode=WR;leBranchCode=SBR;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Calangute;ctxtPinCode=403516;ctxtCountry=India")>
-    <InlineData("mnuNorbenoTeamleaderdst", "frmidbiteamleaderdstmast", "ctxtTeamleaderagentcode", "ctxtTeamleaderagentname", "tblidbiteamleaderdst", "cteamleaderdstcode", "TLN", "Noronha", "leBranchCode=SBR;leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;leAgentCode=RET;ctxtAddress1=Altinho;ctxtPinCode=403001;ctxtCountry=India;ctxtPanNumber=ABCPN1234K;ctxtBankName=Canara")>
-    <InlineData("mnuNorbenoICMSDst", "frmidbiicmsdstmast", "ctxtICMSDSTCode", "ctxtICMSDSTName", "tblidbiicmsdst", "cicmsdstcode", "ICN", "Noronha", "leBranchCode=SBR;leRegionCode=WR;leTeamLeaderDSTCode=TLS;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;leAgentCategoryCode=RET;ctxtAddress1=Fontainhas;ctxtPinCode=403001;ctxtCountry=India")>
-    <InlineData("mnuNorbenoTeamLeaderAgent", "frmidbiteamleaderagentmast", "ctxtTeamleaderagentcode", "ctxtTeamleaderagentname", "tblidbiteamleaderagent", "cteamleaderagentcode", "TAN", "Noronha", "leBranchCode=SBR;leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;leAgentCode=RET;ctxtAddress1=Campal;ctxtPinCode=403001;ctxtCountry=India;ctxtPanNumber=ABCPN1234K")>
-    <InlineData("mnuidbisourcebranch", "frmidbisourcebrmast", "ctxtSbrCode", "ctxtSbrname", "tblidbisourcebr", "csbrcode", "BRN", "Ponda", "leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Church Square;ctxtPinCode=403001;ctxtCountry=India")>
-    Public Sub NewRecordSavesAfterSaveAnsweredNo(item As String, screenName As String, codeBox As String, nameBox As String, table As String,
-                                                 codeColumn As String, code As String, name As String, choice As String)
-        Dim opened = OtherMastersTests.Opened(item, screenName)
-        Dim screen = opened.Screen
-        Try
-            OtherMastersTests.Rows($"delete from {table} where {codeColumn} = :a", code)
-            OtherMastersTests.Click(screen, "Add")
-            OtherMastersTests.Type(screen, codeBox, code)
-            OtherMastersTests.Type(screen, nameBox, name)
-            For Each pick In choice.Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
-                CType(OtherMastersTests.Member(screen, pick.Split("="c)(0)), DevExpress.XtraEditors.BaseEdit).EditValue = pick.Split("="c)(1)
-            Next
-            OtherMastersTests.Click(screen, "Save", answer:=DialogResult.No)
-            Dim saved = OtherMastersTests.Click(screen, "Save")
-            Assert.True(saved.Contains("Record Saved Successfully"), String.Join("|", saved))
-            Assert.Equal(1, Rows($"select 1 from {table} where {codeColumn} = '{code}'").Rows.Count)
-        Finally
-            OtherMastersTests.Leave(opened)
-        End Try
-    End Sub
-
     ''' <summary>Issue 112: an ICMS DST saved without a team leader shows when Browse picks it, so Delete removes that one
     ''' and not the one shown before it.</summary>
     <Fact>
@@ -137,6 +108,48 @@ Public Class IdbiMastersTests
             OtherMastersTests.Click(screen, "Delete")
             Assert.Equal(0, Rows("select 1 from tblidbiicmsdst where cicmsdstcode = 'IC6'").Rows.Count)
             Assert.Equal(1, Rows("select 1 from tblidbiicmsdst where cicmsdstcode = 'IC5'").Rows.Count)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Issue 112: a No at a master's save prompt (and, where the screen takes Escape, a No at the clear prompt that Escape
+    ''' asks) keeps the entry's mode, so the next Save with Yes still adds it (the mode was lost to "X" or taken for a change).
+    ''' </summary>
+    <Theory>
+    <InlineData("mnuNorbenoCity", "frmidbicitymast", "ctxtNORBENOCityCode", "ctxtNORBENOCityName", "tblnorbenocity", "ccitycode", "NOC", "Vasco", True, "leNORBENORegionCode=WR")>
+    <InlineData("mnuNorbenoDSA", "frmidbidsamast", "ctxtDSACode", "ctxtDSAName", "tblidbidsa", "cdsacode", "NOA", "Kerkar", False, "leRegionCode=WR;leBranchCode=SBR;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Ponda;ctxtPinCode=403401;ctxtCountry=India")>
+    <InlineData("mnuNorbenoAgent", "frmidbiagentmast", "ctxtAgentCode", "ctxtAgentName", "tblidbiagent", "cagentcode", "NOG", "Kerkar", False, "leRegionCode=WR;leCityCode=PNJ;leBranchCode=SBR;leTeamLeaderDSTCode=TLA;leAgentCategoryCode=RET;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Porvorim;ctxtPinCode=403521;ctxtCountry=India;ctxtPANNumber=ABCPK1234K")>
+    <InlineData("mnuNorbenoDealer", "frmidbidealermast", "ctxtDealerCode", "ctxtDealerName", "tblidbidealer", "cdealercode", "NOD", "Kerkar", True, "leRegionCode=WR;leBranchCode=SBR;leTeamLeaderId=TLA;leFranchiseeID=FRS;leAgentCode=RET;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Mala;ctxtPinCode=403001;ctxtCountry=India;ctxtPanNumber=ABCPK1234K")>
+    <InlineData("mnuNorbenoDST", "frmidbidstmast", "ctxtDSTCode", "ctxtDSTName", "tblidbidst", "cdstcode", "NOT", "Kerkar", True, "leBranchCode=SBR;leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Miramar;ctxtPinCode=403001;ctxtCountry=India;ctxtMobileNumber=9822000000")>
+    <InlineData("mnuNorbenoFranchisee", "frmidbifranchiseemast", "ctxtFranchiseeCode", "ctxtFranchiseeName", "tblidbifranchisee", "cfranchiseecode", "FRN", "Noronha", False, "leRegionCode=WR;leBranchCode=SBR;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Calangute;ctxtPinCode=403516;ctxtCountry=India")>
+    <InlineData("mnuNorbenoTeamleaderdst", "frmidbiteamleaderdstmast", "ctxtTeamleaderagentcode", "ctxtTeamleaderagentname", "tblidbiteamleaderdst", "cteamleaderdstcode", "TLN", "Noronha", False, "leBranchCode=SBR;leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;leAgentCode=RET;ctxtAddress1=Altinho;ctxtPinCode=403001;ctxtCountry=India;ctxtPanNumber=ABCPN1234K;ctxtBankName=Canara")>
+    <InlineData("mnuNorbenoICMSDst", "frmidbiicmsdstmast", "ctxtICMSDSTCode", "ctxtICMSDSTName", "tblidbiicmsdst", "cicmsdstcode", "ICN", "Noronha", False, "leBranchCode=SBR;leRegionCode=WR;leTeamLeaderDSTCode=TLS;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;leAgentCategoryCode=RET;ctxtAddress1=Fontainhas;ctxtPinCode=403001;ctxtCountry=India")>
+    <InlineData("mnuNorbenoTeamLeaderAgent", "frmidbiteamleaderagentmast", "ctxtTeamleaderagentcode", "ctxtTeamleaderagentname", "tblidbiteamleaderagent", "cteamleaderagentcode", "TAN", "Noronha", False, "leBranchCode=SBR;leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;leAgentCode=RET;ctxtAddress1=Campal;ctxtPinCode=403001;ctxtCountry=India;ctxtPanNumber=ABCPN1234K")>
+    <InlineData("mnuidbisourcebranch", "frmidbisourcebrmast", "ctxtSbrCode", "ctxtSbrname", "tblidbisourcebr", "csbrcode", "BRN", "Ponda", False, "leRegionCode=WR;leCityCode=PNJ;leCityMast=PNJ;leStateMast=GA;ctxtAddress1=Church Square;ctxtPinCode=403001;ctxtCountry=India")>
+    Public Sub NoAtThePromptKeepsTheEntryForTheNextSave(item As String, screenName As String, codeBox As String, nameBox As String, table As String,
+                                                        codeColumn As String, code As String, name As String, escape As Boolean, choice As String)
+        Dim opened = OtherMastersTests.Opened(item, screenName)
+        Dim screen = opened.Screen
+        Try
+            OtherMastersTests.Rows($"delete from {table} where {codeColumn} = :a", code)
+            OtherMastersTests.Click(screen, "Add")
+            OtherMastersTests.Type(screen, codeBox, code)
+            OtherMastersTests.Type(screen, nameBox, name)
+            For Each pick In choice.Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
+                CType(OtherMastersTests.Member(screen, pick.Split("="c)(0)), DevExpress.XtraEditors.BaseEdit).EditValue = pick.Split("="c)(1)
+            Next
+            If escape Then
+                ' Escape typed in the name box, as in SourceBankBranchEscapeDropsAnEntry; No keeps the entry.
+                Dim box = CType(OtherMastersTests.Member(screen, nameBox), Control)
+                Dim esc = Message.Create(box.Handle, &H102, New IntPtr(27), IntPtr.Zero)
+                Assert.Equal({"Clear Form Details"}, OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {esc}), DialogResult.No))
+            End If
+            OtherMastersTests.Click(screen, "Save", DialogResult.No)
+            Dim saved = OtherMastersTests.Click(screen, "Save")
+            Assert.True(saved.Contains("Record Saved Successfully"), String.Join("|", saved))
+            Assert.Equal(1, Rows($"select 1 from {table} where {codeColumn} = '{code}'").Rows.Count)
         Finally
             OtherMastersTests.Leave(opened)
         End Try
