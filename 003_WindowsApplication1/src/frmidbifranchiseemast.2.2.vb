@@ -270,8 +270,8 @@ Partial Public Class frmidbifranchiseemast
             Me.DNFillDisplay.Enabled = True
         ElseIf lcSaveResp = vbNo Then '+++ Value Assign After Getting User Confirmation 
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' mCucat keeps the pending mode. The code field stays editable only
-            ' when the record being entered is new.
+            ' mCucat keeps the pending mode. The code field stays editable only when the record being
+            ' entered is new.
             Me.ctxtFranchiseeCode.Enabled = CType(IIf(mCucat = "I", True, False), Boolean)
         ElseIf lcSaveResp = vbCancel Then '+++ Value Assign After Getting User Confirmation 
             ' Cancel drops the input and reloads the list. The first row is shown when one exists.
