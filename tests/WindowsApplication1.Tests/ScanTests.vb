@@ -384,6 +384,36 @@ Public Class ScanTests
         End Using
     End Function
 
+    ''' <summary>Opens Scan and import signature from its menu item, lists the L&amp;D accounts and ticks the LD box of the
+    ''' listed client SCAN01; gives the runner of the screen's handlers.</summary>
+    Private Shared Function OpenedOnScan01sLdTick(menu As WindowsApplication1.frmMenu, button As DevExpress.XtraBars.BarItem) As Action(Of String, Object)
+        LoginTests.Answering(Sub() button.PerformClick())
+        Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmscansignatureNew")
+        Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
+        Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
+        CType(Field(f, "rdgrptypeofrecord"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 1
+        handler("rdgrptypeofrecord_Validated", EventArgs.Empty)
+        Field(f, "leActype").EditValue = 1
+        Quiet(Picking(Nothing, Sub() handler("btnRefresh_Click", EventArgs.Empty)))
+        grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
+        Assert.True(grid.FocusedRowHandle >= 0)
+        grid.FocusedColumn = grid.Columns("CLD")
+        Quiet(Picking(Nothing, Sub() handler("repCheckSelection_CheckStateChanged", EventArgs.Empty)))
+        Return handler
+    End Function
+
+    ''' <summary>Drops SCAN01's stored signature, closes the screens, gives the menu item back and deletes the picture's
+    ''' folder.</summary>
+    Private Shared Sub LeaveScan01sSignature(menu As WindowsApplication1.frmMenu, button As DevExpress.XtraBars.BarItem, sign As String)
+        ReportsTests.Execute("DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = 14301")
+        ReportsTests.Execute("UPDATE zensatro.tblclmast SET cldsignscanned = 'N' WHERE ncommonclientnumber = 14301")
+        For Each x In menu.MdiChildren
+            x.Dispose()
+        Next
+        button.Enabled = True
+        IO.Directory.Delete(IO.Path.GetDirectoryName(sign), True)
+    End Sub
+
     ''' <summary>Scan and import signature (L&amp;D): the LD tick picks a listed client and Import takes its signature from
     ''' the picture picked in the menu's file window, sends it by FTP and stores it (sp_clientcdslsign,
     ''' sp_storeldclsign), so the client's signature is marked scanned with the picture's bytes.</summary>
@@ -396,18 +426,7 @@ Public Class ScanTests
             Try
                 IO.Directory.CreateDirectory(CStr(Global_("gcLocalOutPutFolder")) & "\Sign\LD")
                 IO.File.Delete(CStr(Global_("gcLocalOutPutFolder")) & "\Sign\LD\14301.bmp")
-                LoginTests.Answering(Sub() button.PerformClick())
-                Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmscansignatureNew")
-                Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
-                Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
-                CType(Field(f, "rdgrptypeofrecord"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 1
-                handler("rdgrptypeofrecord_Validated", EventArgs.Empty)
-                Field(f, "leActype").EditValue = 1
-                Quiet(Picking(Nothing, Sub() handler("btnRefresh_Click", EventArgs.Empty)))
-                grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
-                Assert.True(grid.FocusedRowHandle >= 0)
-                grid.FocusedColumn = grid.Columns("CLD")
-                Quiet(Picking(Nothing, Sub() handler("repCheckSelection_CheckStateChanged", EventArgs.Empty)))
+                Dim handler = OpenedOnScan01sLdTick(menu, button)
                 Dim shown = Picking(sign, Sub() handler("btnImportSign_Click", EventArgs.Empty))
                 ' Then the screen shows the stored file through Image.FromFile, which under Mono does not take the program's
                 ' backslash path (a GDI+ error); the signature is stored by then.
@@ -417,13 +436,7 @@ Public Class ScanTests
                 Assert.Equal(IO.File.ReadAllBytes(sign), CType(kept(0), Byte()))
                 Assert.Equal("Y", CStr(kept(1)))
             Finally
-                ReportsTests.Execute("DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = 14301")
-                ReportsTests.Execute("UPDATE zensatro.tblclmast SET cldsignscanned = 'N' WHERE ncommonclientnumber = 14301")
-                For Each x In menu.MdiChildren
-                    x.Dispose()
-                Next
-                button.Enabled = True
-                IO.Directory.Delete(IO.Path.GetDirectoryName(sign), True)
+                LeaveScan01sSignature(menu, button, sign)
             End Try
         End Using
     End Sub
@@ -440,17 +453,7 @@ Public Class ScanTests
         Try
             IO.Directory.CreateDirectory(CStr(Global_("gcLocalOutPutFolder")) & "\Sign\LD")
             IO.File.WriteAllText(kept, "kept")
-            LoginTests.Answering(Sub() button.PerformClick())
-            Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "frmscansignatureNew")
-            Dim handler = Sub(name As String, e As Object) f.GetType().GetMethod(name, Any).Invoke(f, {Nothing, e})
-            Dim grid = CType(Field(f, "grViewClient"), DevExpress.XtraGrid.Views.Grid.GridView)
-            CType(Field(f, "rdgrptypeofrecord"), DevExpress.XtraEditors.RadioGroup).SelectedIndex = 1
-            handler("rdgrptypeofrecord_Validated", EventArgs.Empty)
-            Field(f, "leActype").EditValue = 1
-            Quiet(Picking(Nothing, Sub() handler("btnRefresh_Click", EventArgs.Empty)))
-            grid.FocusedRowHandle = grid.LocateByValue("CCLIENTCODE", "SCAN01")
-            grid.FocusedColumn = grid.Columns("CLD")
-            Quiet(Picking(Nothing, Sub() handler("repCheckSelection_CheckStateChanged", EventArgs.Empty)))
+            Dim handler = OpenedOnScan01sLdTick(menu, button)
             OtherMastersTests.Doing(Sub() handler("btnImportSign_Click", EventArgs.Empty), DialogResult.No, file:=sign)
             Assert.Equal("kept", IO.File.ReadAllText(kept))
             Assert.Equal({"Signature already scanned, Overwrite ? "}, OtherMastersTests.Doing(Sub() handler("btnScanSignature_Click", EventArgs.Empty), DialogResult.No, file:=sign))
@@ -459,13 +462,7 @@ Public Class ScanTests
             Assert.Equal({"Acquire image"}, OtherMastersTests.Doing(Sub() handler("btnScanSignature_Click", EventArgs.Empty)))
         Finally
             IO.File.Delete(kept)
-            ReportsTests.Execute("DELETE FROM zensatro.tblldclsignature WHERE ncommonclientnumber = 14301")
-            ReportsTests.Execute("UPDATE zensatro.tblclmast SET cldsignscanned = 'N' WHERE ncommonclientnumber = 14301")
-            For Each x In menu.MdiChildren
-                x.Dispose()
-            Next
-            button.Enabled = True
-            IO.Directory.Delete(IO.Path.GetDirectoryName(sign), True)
+            LeaveScan01sSignature(menu, button, sign)
         End Try
     End Sub
 
