@@ -194,9 +194,7 @@ Partial Public Class frmscansignatureNew
                     XtraMessageBox.Show(lcReturnvalue.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                     ' Image.FromFile keeps the file open until the image is disposed, so a copy
                     ' is shown and the loaded image is disposed at once.
-                    Using loSignImage As Image = Image.FromFile(gcLocalOutPutFolder & "\Sign\NSDL\bo\" & mcSignFileName)
-                        AxImgMain.Image = New Bitmap(loSignImage)
-                    End Using
+                    AxImgMain.Image = CopyOfImage(gcLocalOutPutFolder & "\Sign\NSDL\bo\" & mcSignFileName)
                     If File.Exists(mcSignFileName) Then
                         Kill(mcSignFileName)
                     End If
@@ -264,9 +262,7 @@ Partial Public Class frmscansignatureNew
                         Return
                     End If
                     XtraMessageBox.Show(lcReturnvalue.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
-                    Using loSignImage As Image = Image.FromFile(gcLocalOutPutFolder & "\Sign\CDSL\BO\b" & mcSignFileName)
-                        AxImgMain.Image = New Bitmap(loSignImage)
-                    End Using
+                    AxImgMain.Image = CopyOfImage(gcLocalOutPutFolder & "\Sign\CDSL\BO\b" & mcSignFileName)
                     If File.Exists(mcSignFileName) Then
                         Kill(mcSignFileName)
                     End If
@@ -332,9 +328,7 @@ Partial Public Class frmscansignatureNew
                         Return
                     End If
                     XtraMessageBox.Show(lcReturnvalue.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
-                    Using loSignImage As Image = Image.FromFile(gcLocalOutPutFolder & "\Sign\LD\" & mcSignFileName)
-                        AxImgMain.Image = New Bitmap(loSignImage)
-                    End Using
+                    AxImgMain.Image = CopyOfImage(gcLocalOutPutFolder & "\Sign\LD\" & mcSignFileName)
                     If File.Exists(mcSignFileName) Then
                         Kill(mcSignFileName)
                     End If

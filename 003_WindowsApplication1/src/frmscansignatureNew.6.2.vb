@@ -141,9 +141,7 @@ Partial Public Class frmscansignatureNew
                     If lcReturnStr.Substring(0, 2) <> "99" Then XtraMessageBox.Show(strarray1(0).Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK) : Exit Sub
                     XtraMessageBox.Show(lcReturnStr.Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK)
                     ' Image.FromFile keeps the file open for as long as the Image exists.
-                    Using loImage As Image = Image.FromFile(lcFilePathSign)
-                        AxImgMain.Image = New Bitmap(loImage)
-                    End Using
+                    AxImgMain.Image = CopyOfImage(lcFilePathSign)
                     ' mcSignFileName has no folder, so File.Exists and Kill resolve it against the
                     ' current working directory.
                     If File.Exists(mcSignFileName) Then Kill(mcSignFileName)
@@ -199,9 +197,7 @@ Partial Public Class frmscansignatureNew
                     Dim strarray1() = Split(lcReturnStr, "~", , CompareMethod.Text)
                     If lcReturnStr.Substring(0, 2) <> "99" Then XtraMessageBox.Show(strarray1(0).Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK) : Exit Sub
                     XtraMessageBox.Show(lcReturnStr.Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK)
-                    Using loImage As Image = Image.FromFile(lcFilePathSign)
-                        AxImgMain.Image = New Bitmap(loImage)
-                    End Using
+                    AxImgMain.Image = CopyOfImage(lcFilePathSign)
                     If File.Exists(mcSignFileName) Then Kill(mcSignFileName)
                 End If
             End If
@@ -272,9 +268,7 @@ Partial Public Class frmscansignatureNew
                     Dim strarray1() = Split(lcReturnStr, "~", , CompareMethod.Text)
                     If lcReturnStr.Substring(0, 2) <> "99" Then XtraMessageBox.Show(strarray1(0).Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK) : Exit Sub
                     XtraMessageBox.Show(lcReturnStr.Substring(2), "ZENSATRO - " & Text, MessageBoxButtons.OK)
-                    Using loImage As Image = Image.FromFile(lcFilePathSign)
-                        AxImgMain.Image = New Bitmap(loImage)
-                    End Using
+                    AxImgMain.Image = CopyOfImage(lcFilePathSign)
                     If File.Exists(mcSignFileName) Then Kill(mcSignFileName)
                 End If
             End If
@@ -403,4 +397,15 @@ Partial Public Class frmscansignatureNew
             CatchOperations(ex, Me)
         End Try
     End Function
+
+    ''' <summary>
+    ''' A copy of the picture in the file: Image.FromFile keeps its file open until the image is
+    ''' disposed, so the copy is shown and the file stays free.
+    ''' </summary>
+    Private Shared Function CopyOfImage(ByVal lcFile As String) As Image
+        Using loImage As Image = Image.FromFile(lcFile)
+            Return New Bitmap(loImage)
+        End Using
+    End Function
+
 End Class
