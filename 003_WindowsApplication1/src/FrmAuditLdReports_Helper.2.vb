@@ -199,16 +199,16 @@ Partial Friend Class FrmAuditLdReports_Helper
                 End If
 
                 If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                    lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                    lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
                 Else
-                    lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                    lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                    lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                    lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
                 End If
                 If moFrm.nchkOperator.CheckState = CheckState.Checked Then
                     lcUserId = moFrm.ctxtOperatorname.Text
                     lcQuery += " and trim(temp.cmaker) = '" & lcUserId.Trim.Replace("'", "''") & "' "
                 End If
-            End If
+            Else
 
             ' Every branch carries its own 'Brok Type' literal, so the grid can tell the types
             ' apart and UNION does not merge identical rows of different types.
@@ -249,13 +249,13 @@ Partial Friend Class FrmAuditLdReports_Helper
             ' of 01/04 and a To date of 30/04 keep a change at 30/04 23:59. When both dates are
             ' equal, a single equality test replaces the two bounds.
             If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                ' The date literal is written with the current culture's date format and Oracle
-                ' reads it with 'dd/MM/yyyy', so the machine's short date pattern must be
-                ' day/month/year.
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                ' The date literal is written as day/month/year with the invariant culture, so
+                ' it matches the 'dd/MM/yyyy' mask Oracle reads it with, whatever the
+                ' machine's short date pattern.
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             Else
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             End If
             ' The date and operator filters are appended to every SELECT separately. In a UNION
             ' each branch has its own WHERE, so a filter added only after the last branch would
@@ -290,10 +290,10 @@ Partial Friend Class FrmAuditLdReports_Helper
             lcQuery += "and temp1.NPROUCTCODE = temp2.nproductcode "
             lcQuery += "and temp1.cfirmnumber = temp2.cfirmnumber "
             If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             Else
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             End If
             If moFrm.nchkOperator.CheckState = CheckState.Checked Then
                 lcUserId = moFrm.ctxtOperatorname.Text
@@ -322,10 +322,10 @@ Partial Friend Class FrmAuditLdReports_Helper
             lcQuery += "and temp1.CGROUPCODE = temp3.BOOKCODE  and temp1.NPROUCTCODE = temp3.nproductcode "
             lcQuery += "and temp1.NPROUCTCODE = temp2.nproductcode and temp1.cfirmnumber = temp2.cfirmnumber "
             If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             Else
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             End If
             If moFrm.nchkOperator.CheckState = CheckState.Checked Then
                 lcUserId = moFrm.ctxtOperatorname.Text
@@ -347,10 +347,10 @@ Partial Friend Class FrmAuditLdReports_Helper
             lcQuery += "and temp1.NPROUCTCODE = temp2.nproductcode "
             lcQuery += "and temp1.cfirmnumber = temp2.cfirmnumber "
             If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             Else
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             End If
             If moFrm.nchkOperator.CheckState = CheckState.Checked Then
                 lcUserId = moFrm.ctxtOperatorname.Text
@@ -379,10 +379,10 @@ Partial Friend Class FrmAuditLdReports_Helper
             lcQuery += "and temp1.NPROUCTCODE = temp2.nproductcode and temp1.cfirmnumber = temp2.cfirmnumber "
 
             If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             Else
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             End If
             If moFrm.nchkOperator.CheckState = CheckState.Checked Then
                 lcUserId = moFrm.ctxtOperatorname.Text
@@ -403,10 +403,10 @@ Partial Friend Class FrmAuditLdReports_Helper
             lcQuery += "and temp1.NPROUCTCODE = temp2.nproductcode "
             lcQuery += "and temp1.cfirmnumber = temp2.cfirmnumber "
             If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             Else
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             End If
             If moFrm.nchkOperator.CheckState = CheckState.Checked Then
                 lcUserId = moFrm.ctxtOperatorname.Text
@@ -434,10 +434,10 @@ Partial Friend Class FrmAuditLdReports_Helper
             ' not change which rows are returned.
             lcQuery += "and (temp3.BROKCODE!=temp1.CJOBBINGBROKCODE or temp3.dvalidupto!=temp1.DVALIDUPTO) "
             If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             Else
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             End If
             If moFrm.nchkOperator.CheckState = CheckState.Checked Then
                 lcUserId = moFrm.ctxtOperatorname.Text
@@ -459,10 +459,10 @@ Partial Friend Class FrmAuditLdReports_Helper
             lcQuery += "and temp1.NPROUCTCODE = temp2.nproductcode "
             lcQuery += "and temp1.cfirmnumber = temp2.cfirmnumber "
             If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             Else
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy'),'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             End If
             If moFrm.nchkOperator.CheckState = CheckState.Checked Then
                 lcUserId = moFrm.ctxtOperatorname.Text
@@ -490,10 +490,10 @@ Partial Friend Class FrmAuditLdReports_Helper
             lcQuery += "and temp1.CGROUPCODE = temp3.BOOKCODE  and temp1.NPROUCTCODE = temp3.nproductcode "
             lcQuery += "and temp1.NPROUCTCODE = temp2.nproductcode and temp1.cfirmnumber = temp2.cfirmnumber "
             If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             Else
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             End If
             If moFrm.nchkOperator.CheckState = CheckState.Checked Then
                 lcUserId = moFrm.ctxtOperatorname.Text
@@ -515,14 +515,15 @@ Partial Friend Class FrmAuditLdReports_Helper
             lcQuery += "and temp1.NPROUCTCODE=temp2.nproductcode "
             lcQuery += "and temp1.cfirmnumber=temp2.cfirmnumber "
             If moFrm.dteDateFrom.DateTime.Date = moFrm.dteDateTo.DateTime.Date Then
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             Else
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')>=to_date('" & CDate(moFrm.dteDateFrom.DateTime.Date) & "','dd/MM/yyyy') "
-                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')<=to_date('" & CDate(moFrm.dteDateTo.DateTime.Date) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')>=to_date('" & moFrm.dteDateFrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+                lcQuery += " and to_date(to_char(temp1.DMODIFIEDDATE,'dd/MM/yyyy') ,'dd/MM/yyyy')<=to_date('" & moFrm.dteDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
             End If
             If moFrm.nchkOperator.CheckState = CheckState.Checked Then
                 lcUserId = moFrm.ctxtOperatorname.Text
                 lcQuery += " and trim(temp.cmaker) = '" & lcUserId.Trim.Replace("'", "''") & "' "
+            End If
             End If
 
             ' The whole query runs once over the database link with the logged-in credentials. A
