@@ -156,8 +156,14 @@ Implements IDisposable
             formatCondition.Appearance.BackColor = Color.Red
             formatCondition.Appearance.Options.UseBackColor = True
             formatCondition.Column = moFrm.grvwAuditBankDetails.Columns(gridcolumn1)
-            formatCondition.Column = moFrm.grvwAuditBankDetails.Columns(gridcolumn2)
             moFrm.grvwAuditBankDetails.FormatConditions.Add(formatCondition)
+            Dim formatCondition2 As New StyleFormatCondition()
+            formatCondition2.Condition = FormatConditionEnum.Expression
+            formatCondition2.Expression = formatCondition.Expression
+            formatCondition2.Appearance.BackColor = Color.Red
+            formatCondition2.Appearance.Options.UseBackColor = True
+            formatCondition2.Column = moFrm.grvwAuditBankDetails.Columns(gridcolumn2)
+            moFrm.grvwAuditBankDetails.FormatConditions.Add(formatCondition2)
         Catch ex As Exception
             ' An error is reported but does not stop the remaining column pairs.
             CatchOperations(ex, moFrm)
