@@ -47,9 +47,8 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
 
     Private Sub chkCmbFirm_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkCmbFirm.Validating
         Try
-            ' A blank firm is rejected only when the screen is in neither insert ("I") nor update
-            ' ("U") mode.
-            If mCucat <> "I" And mCucat <> "U" Then
+            ' A blank firm is rejected unless the screen is in update ("U") mode.
+            If mCucat <> "U" Then
                 If chkCmbFirm.Text = "" Then
                     moCCmtooltip.ShowToolTip(chkCmbFirm, "Firm cannot be left Blank", System.Drawing.SystemIcons.Exclamation.ToBitmap, ToolTipLocation.TopCenter, True)
                     e.Cancel = True
@@ -70,7 +69,7 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
 
     Private Sub grVwFirm_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwFirm.FocusedRowChanged
         Try
-            If grVwFirm.FocusedRowHandle <= 0 Then Exit Sub
+            If grVwFirm.FocusedRowHandle < 0 Then Exit Sub
             If Me.grVwFirm.GetRowCellValue(Me.grVwFirm.FocusedRowHandle, "Select") = 1 Then
 
                 chkCmbFirm.Text = Me.grVwFirm.GetRowCellValue(Me.grVwFirm.FocusedRowHandle, "Firm")
