@@ -53,12 +53,13 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
             objLDToolBar.LD_EnableDisableToolBar(LDBarManager, "Str71280")
             LoadAllData()
             ShowAllData()
-            ' This reads row 0 without checking for rows. With an empty table the index throws,
-            ' ShowError reports it, and the rest of the reset does not run.
-            FillFirmGrid(dtAllData.Rows(0)("Str34742").ToString(), dtAllData.Rows(0)("Str16846").ToString(), Nothing)
-            ' An empty record id is passed here, while Load and the navigator pass the row's
-            ' Str808375 value.
-            DisplayRecord("", dtAllData.Rows(0)("Str34742").ToString(), dtAllData.Rows(0)("Str16846").ToString())
+            ' Row 0 is only read when the table has rows, so the rest of the reset always runs.
+            If Not IsNothing(dtAllData) AndAlso dtAllData.Rows.Count > 0 Then
+                FillFirmGrid(dtAllData.Rows(0)("Str34742").ToString(), dtAllData.Rows(0)("Str16846").ToString(), Nothing)
+                ' An empty record id is passed here, while Load and the navigator pass the row's
+                ' Str808375 value.
+                DisplayRecord("", dtAllData.Rows(0)("Str34742").ToString(), dtAllData.Rows(0)("Str16846").ToString())
+            End If
             AddUpdateFlg = "Str68896"
             oLDCommon.LD_EnableChange(Me, False)
             grVwFirm.OptionsBehavior.Editable = False
