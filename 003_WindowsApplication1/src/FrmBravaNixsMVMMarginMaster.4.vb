@@ -25,8 +25,8 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
 
     Private Sub cTxtMargin_Validating(sender As System.Object, e As CancelEventArgs) Handles cTxtMargin.Validating
         Try
-            ' CDbl throws on empty or non-numeric text. The Catch handles it without setting
-            ' e.Cancel, so such text does not hold focus here. Accepted range is above 0 up to 100
+            ' CDbl throws on empty or non-numeric text. The Catch handles it and sets
+            ' e.Cancel, so such text holds focus here. Accepted range is above 0 up to 100
             ' inclusive: 100 passes, while 0 and 100.5 are rejected.
             If CDbl(cTxtMargin.Text) > 100 Then
                 objToolTipCtl.ShowToolTip(cTxtMargin, Suggestion.sug5013, SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
@@ -38,6 +38,7 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
             End If
         Catch ex As System.Exception
             HandleException(ex, Me)
+            e.Cancel = True
         End Try
     End Sub
     Private Sub leexchange_GotFocus(sender As System.Object, e As System.EventArgs) Handles leexchange.GotFocus
@@ -58,8 +59,8 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
     Private Sub chkCmbFirm_Validating(sender As System.Object, e As CancelEventArgs) Handles chkCmbFirm.Validating
         Try
             ' Under Option Compare Text these mode checks ignore case. The empty-firm check runs
-            ' only when the form is in neither Add nor Edit mode.
-            If _pctag <> "Add" And _pctag <> "Edit" Then
+            ' only when the form is in Add or Edit mode.
+            If _pctag = "Add" Or _pctag = "Edit" Then
                 If chkCmbFirm.Text = "" Then
                     objToolTipCtl.ShowToolTip(chkCmbFirm, Suggestion.sug5096, SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
                     e.Cancel = True
@@ -77,9 +78,9 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
     End Sub
     Private Sub grVwFirm_FocusedRowChanged(sender As System.Object, e As FocusedRowChangedEventArgs) Handles grVwFirm.FocusedRowChanged
         Try
-            ' A focused handle of 0 or less is never copied into the combo text. That includes the
-            ' first data row and negative handles such as group rows.
-            If grVwFirm.FocusedRowHandle > 0 Then
+            ' A negative focused handle is never copied into the combo text. That includes
+            ' negative handles such as group rows.
+            If grVwFirm.FocusedRowHandle >= 0 Then
                 If grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, "FE_CHOICE") = 1 Then
                     chkCmbFirm.Text = CStr(grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, "FE_FIRM_NO"))
                 End If
