@@ -54,13 +54,13 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
                     If (UserMode = "Ud") Then
                         .Add("and firm_code in ('" & SqlLiteral(chkCmbFirm.EditValue.ToString).Replace(",", "','") & "')")
                     Else
-                        .Add("and firm_code in ('" & SqlLiteral(_applicableFirm) & "')")
+                        .Add("and firm_code in ('" & SqlLiteral(_applicableFirm.TrimEnd(","c)).Replace(",", "','") & "')")
                     End If
 
                     .Add("and exch_code='" & SqlLiteral(leexchange.Text) & "'")
                     .Add("and seccode='" & SqlLiteral(leSecurityCode.Text) & "'")
-                    ' The month abbreviation follows the current culture.
-                    .Add("and application_date='" & DtApplication.DateTime.ToString("dd-MMM-yyyy") & "'")
+                    ' The month abbreviation uses the invariant culture.
+                    .Add("and application_date='" & DtApplication.DateTime.ToString("dd-MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture) & "'")
                     .Add("and Margin='" & SqlLiteral(cTxtMargin.Text) & "'")
                     .Add("and add_long='" & SqlLiteral(ctxtAddLong.Text) & "'")
                     .Add("and add_short='" & SqlLiteral(ctxtAddShort.Text) & "'")
