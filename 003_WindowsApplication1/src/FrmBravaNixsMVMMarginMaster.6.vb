@@ -232,7 +232,7 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
             ' Rows(0) throws on an empty navigator table. The catch then skips the rest, so mCucat
             ' and the editable state are not reset.
             GetFirmNumberGrid(modtDatanavigator.Rows(0)("Code").ToString, modtDatanavigator.Rows(0)("ScripCode").ToString)
-            DisplayRecord("", modtDatanavigator.Rows(0)("Code").ToString, modtDatanavigator.Rows(0)("ScripCode").ToString)
+            DisplayRecord(modtDatanavigator.Rows(0)("cfirmnumber").ToString, modtDatanavigator.Rows(0)("Code").ToString, modtDatanavigator.Rows(0)("ScripCode").ToString)
             ' Outside "I" and "U", FocusedRowChanged redisplays the focused record again.
             mCucat = "R"
             moLDCommonFunction.LD_EnableChange(Me, False)
@@ -301,6 +301,7 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
             ' Reached only when every step above succeeded.
             WaitForm.Instance("Loading...") = False
         Catch ex As Exception
+            WaitForm.Instance("Loading...") = False
             Call CatchOperations(ex, Me)
         End Try
     End Sub
@@ -422,7 +423,7 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
             ' values being typed are not overwritten.
             If mCucat <> "I" And mCucat <> "U" Then
                 lnDocPosition = grVwAllData.FocusedRowHandle
-                If grVwAllData.FocusedRowHandle > 0 Then
+                If grVwAllData.FocusedRowHandle >= 0 Then
                     DisplayRecord(grVwAllData.GetFocusedRowCellValue("Firm").ToString(), grVwAllData.GetFocusedRowCellValue("ExCode").ToString(), grVwAllData.GetFocusedRowCellValue("ScripCode").ToString())
                     GetFirmNumberGrid(grVwAllData.GetFocusedRowCellValue("ExCode").ToString(), grVwAllData.GetFocusedRowCellValue("ScripCode").ToString(), grVwAllData.GetFocusedRowCellValue("Firm").ToString())
                 End If
