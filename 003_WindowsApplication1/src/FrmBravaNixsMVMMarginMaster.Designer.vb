@@ -419,8 +419,8 @@ Partial Class FrmBravaNixsMVMMarginMaster
         Me.cTxtMargin.Properties.AppearanceReadOnly.Options.UseFont = True
         Me.cTxtMargin.Properties.AppearanceReadOnly.Options.UseForeColor = True
         Me.cTxtMargin.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.cTxtMargin.Properties.Mask.EditMask = "[A-Z]+"
-        Me.cTxtMargin.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.cTxtMargin.Properties.Mask.EditMask = "(\d*\.\d+|\d+\.\d*|\d+)"
+        Me.cTxtMargin.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.cTxtMargin.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.cTxtMargin.Size = New System.Drawing.Size(102, 20)
         Me.cTxtMargin.StyleController = Me.LayoutControl1
@@ -873,7 +873,7 @@ Partial Class FrmBravaNixsMVMMarginMaster
         Me.nTxtASMMargin.Properties.AppearanceReadOnly.Options.UseForeColor = True
         Me.nTxtASMMargin.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.nTxtASMMargin.Properties.Mask.UseMaskAsDisplayFormat = True
-        Me.nTxtASMMargin.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        Me.nTxtASMMargin.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.nTxtASMMargin.Properties.Mask.EditMask = "(\d*\.\d+|\d+\.\d*|\d+)"
         Me.nTxtASMMargin.Size = New System.Drawing.Size(160, 20)
         Me.nTxtASMMargin.StyleController = Me.LayoutControl1
