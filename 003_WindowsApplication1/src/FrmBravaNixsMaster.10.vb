@@ -97,13 +97,13 @@ Partial Public Class FrmBravaNixsMaster
                 If (Not (mStrCashderivativeSelected = CComboEditDirectOrDerivative.DirectCompany)) Then
                     cCCMToolTipCtrl.ShowToolTip(DtContractExpiry, Indiainfo.CC_DtContractExpiryInvalid, System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
                     e.Cancel = True
-                Else
-                    'check for ContractExpiry is passed live date
-                    If (CDate(DtContractExpiry.Text) < Date.Now) Then
-                        cCCMToolTipCtrldummy.ShowToolTip(DtContractExpiry, Indiainfo.CC_DtContractExpiryLiveDateValidation, System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
-                        e.Cancel = True
-                        Exit Sub
-                    End If
+                End If
+            Else
+                'check for ContractExpiry is passed live date
+                If (CDate(DtContractExpiry.Text) < Date.Now) Then
+                    cCCMToolTipCtrldummy.ShowToolTip(DtContractExpiry, Indiainfo.CC_DtContractExpiryLiveDateValidation, System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
+                    e.Cancel = True
+                    Exit Sub
                 End If
             End If
         Catch ex As Exception
