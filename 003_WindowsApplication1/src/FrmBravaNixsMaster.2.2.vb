@@ -115,6 +115,7 @@ Partial Public Class FrmBravaNixsMaster
                 dnFillDisplay.Position = FrmObj.pnNetPosition
                 GetFirmNumberGrid(strCondArr(1), strCondArr(0))
             End If
+            FrmObj.Dispose()
 
 
         Catch ex As Exception
