@@ -164,7 +164,7 @@ Partial Public Class FrmBravaNixsMaster
                     moCCMToolTipCtrl.ShowToolTip(cTxtSearchCode, "Underlying Search Code cannot be Left Empty.", System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
                     Exit Sub
 
-                ElseIf cTxtContractMul.Text = "" Or cTxtContractMul.Text = "0" Then
+                ElseIf cTxtContractMul.Text = "" Or Val(cTxtContractMul.Text) <= 0 Then
 
                     moCCMToolTipCtrl.ShowToolTip(cTxtContractMul, "Underlying Multiplier cannot be Less than or Equal to Zero", System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
                     Exit Sub
@@ -193,12 +193,16 @@ Partial Public Class FrmBravaNixsMaster
 
                     Dim lcChkTempsr As String = ""
                     Dim lcChkSymbol As String = ""
+                    Dim lbPartialRow As Boolean = False
                     Dim lci As Integer
                     ' The Symbol and Sr values of every row are joined, so each result is empty
                     ' only when that column is blank in all rows.
                     For lci = 0 To grVwDerivativesMast.RowCount - 1
                         lcChkSymbol = lcChkSymbol & grVwDerivativesMast.GetRowCellValue(lci.ToString(), "Symbol").ToString.Trim
                         lcChkTempsr = lcChkTempsr & grVwDerivativesMast.GetRowCellValue(lci.ToString(), "Sr").ToString.Trim
+                        If (grVwDerivativesMast.GetRowCellValue(lci.ToString(), "Symbol").ToString.Trim = "") <> (grVwDerivativesMast.GetRowCellValue(lci.ToString(), "Sr").ToString.Trim = "") Then
+                            lbPartialRow = True
+                        End If
 
                     Next
                     Dim lcvalLen As Integer
@@ -207,12 +211,13 @@ Partial Public Class FrmBravaNixsMaster
                     If grVwDerivativesMast.GetRowCellValue(grVwDerivativesMast.FocusedRowHandle, "Code Type").ToString.Trim = "Multiple" Then
 
                         ' Both columns blank means no exchange has a download code. Only one of
-                        ' them blank means the codes are incomplete.
+                        ' them blank, or any row with only one of them filled, means the codes
+                        ' are incomplete.
                         If lcChkSymbol = "" And lcChkTempsr = "" Then
 
                             XtraMessageBox.Show("Underlying download code is not specified for any of the exchanges", "ZENSATRO - Derivatives Market")
                             Exit Sub
-                        ElseIf lcChkSymbol = "" Or lcChkTempsr = "" Then
+                        ElseIf lcChkSymbol = "" Or lcChkTempsr = "" Or lbPartialRow Then
 
                             XtraMessageBox.Show("Invalid Download Code specified for the Underlying", "ZENSATRO - Derivatives Market")
                             Exit Sub
