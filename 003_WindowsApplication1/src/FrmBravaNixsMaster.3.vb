@@ -20,6 +20,7 @@ Partial Public Class FrmBravaNixsMaster
             ' While frmvalid is False, the close is cancelled.
             If (frmvalid = False) Then
                 e.Cancel = True
+                Exit Sub
             End If
 
             System.GC.Collect()
@@ -113,6 +114,7 @@ Partial Public Class FrmBravaNixsMaster
                 FetchDerivMaster(retarray(1), retarray(0))
 
             End If
+            deptbrwfrm.Dispose()
         Catch ex As Exception
             Call LD_ErrSummary(ex, Me)
         End Try
