@@ -193,12 +193,16 @@ Partial Public Class FrmBravaNixsMaster
                 End If
                 Dim lcDertCodes As String = ""
                 Dim lcFirmCodes As String = ""
-                ' Codes from every row are joined together, so the checks below only prove that
-                ' some row has a value. For example, firm codes "A" and "" join to "A", which
-                ' passes. A Nothing cell throws here and is reported through ERRHANDLE_Renamed.
+                Dim lbCodeMissing As Boolean = False
+                ' Codes from every row are joined together, and any row lacking either code is
+                ' flagged. For example, firm codes "A" and "" join to "A", but the second row is
+                ' flagged. A Nothing cell throws here and is reported through ERRHANDLE_Renamed.
                 For lnRow As Integer = 0 To grVwDerivativesMast.RowCount - 1
                     lcFirmCodes &= grVwDerivativesMast.GetRowCellValue(lnRow.ToString(), "LID_FIRM_CODE").ToString().Trim()
                     lcDertCodes &= grVwDerivativesMast.GetRowCellValue(lnRow.ToString(), "LID_DERT_CODE").ToString().Trim()
+                    If grVwDerivativesMast.GetRowCellValue(lnRow.ToString(), "LID_FIRM_CODE").ToString().Trim() = "" Or grVwDerivativesMast.GetRowCellValue(lnRow.ToString(), "LID_DERT_CODE").ToString().Trim() = "" Then
+                        lbCodeMissing = True
+                    End If
                 Next
                 ' The option checks run only when the focused row is "OPT". Other instrument types
                 ' go straight to the insert.
@@ -207,7 +211,7 @@ Partial Public Class FrmBravaNixsMaster
                         XtraMessageBox.Show("Please enter the Firm Code and Derivative Code.", "Northwind Markets")
                         Exit Sub
                     End If
-                    If lcFirmCodes = "" Or lcDertCodes = "" Then
+                    If lcFirmCodes = "" Or lcDertCodes = "" Or lbCodeMissing Then
                         XtraMessageBox.Show("Please enter both the Firm Code and Derivative Code.", "Northwind Markets")
                         Exit Sub
                     End If
