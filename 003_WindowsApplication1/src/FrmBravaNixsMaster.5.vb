@@ -114,9 +114,9 @@ Partial Public Class FrmBravaNixsMaster
     End Sub
     Private Sub GrVwFirmNumber_FocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles GrVwFirmNumber.FocusedRowChanged
         Try
-            ' Only handles above zero are acted on. Row handle 0 and negative handles, which are
+            ' Only handles of zero and above are acted on. Negative handles, which are
             ' special rows, never load data or set the firm name.
-            If GrVwFirmNumber.FocusedRowHandle > 0 Then
+            If GrVwFirmNumber.FocusedRowHandle >= 0 Then
                 ' In add mode the entry being typed is not overwritten with a stored record.
                 If pblCheckAddEdit <> ADD_CHECK Then
                     blFillData(Me.cTxtSearchCode.Text, GrVwFirmNumber.GetFocusedRowCellValue("FIRM_NO"))
@@ -191,7 +191,7 @@ Partial Public Class FrmBravaNixsMaster
         Try
             ' The check is skipped in RIGHT_CHECK mode. The other price fields check in every
             ' mode.
-            If cTxtNumerator.Text < "0" And pblCheckAddEdit <> RIGHT_CHECK Then
+            If Val(cTxtNumerator.Text) <= 0 And pblCheckAddEdit <> RIGHT_CHECK Then
                 TltTipInsertEdit.ShowToolTip(cTxtNumerator, "Value Can not 0 or Negative ", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
                 ' Cancelling the validation keeps focus in the field until the value passes.
                 e.Cancel = True
@@ -220,8 +220,8 @@ Partial Public Class FrmBravaNixsMaster
     End Sub
     Private Sub cTxtNumPrice_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles cTxtNumPrice.Validating
         Try
-            ' This compares text to text under Option Compare Text, not numbers.
-            If cTxtNumPrice.Text < "0" Then
+            ' This compares the numeric value of the text, not the text itself.
+            If Val(cTxtNumPrice.Text) <= 0 Then
                 TltTipInsertEdit.ShowToolTip(cTxtNumPrice, "Value Can not 0 or Negative ", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
                 e.Cancel = True
             End If
@@ -231,7 +231,7 @@ Partial Public Class FrmBravaNixsMaster
     End Sub
     Private Sub cTxtDenom_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles cTxtDenom.Validating
         Try
-            If cTxtDenom.Text < "0" Then
+            If Val(cTxtDenom.Text) <= 0 Then
                 TltTipInsertEdit.ShowToolTip(cTxtDenom, "Value Can not 0 or Negative ", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
                 e.Cancel = True
             End If
@@ -241,7 +241,7 @@ Partial Public Class FrmBravaNixsMaster
     End Sub
     Private Sub cTxtDPrice_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles cTxtDPrice.Validating
         Try
-            If cTxtDPrice.Text < "0" Then
+            If Val(cTxtDPrice.Text) <= 0 Then
                 TltTipInsertEdit.ShowToolTip(cTxtDPrice, "Value Can not 0 or Negative ", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
                 e.Cancel = True
             End If
