@@ -71,6 +71,7 @@ Partial Public Class FrmBravaNixsMaster
                 ' "|" becomes "','", so "101|205" is sent as "101','205".
                 strChkFirmName = String.Format("<FirmName>{0}</FirmName>", ChkCmbFirmName.EditValue.ToString.Replace("|", "','"))
                 strData = c0906fac1c02c6afd0285c0b5a35382b0.getBravaNixsMast(gstrCompanyCode, 2, "", "", strChkFirmName, gstrSecurityXML)
+                strFirmName = strChkFirmName
             Else
                 ' This drops the trailing pipe, turning "101|205|" into "101|205". With no firm
                 ' ticked the length is zero, Substring raises, and the Catch reports the error.
