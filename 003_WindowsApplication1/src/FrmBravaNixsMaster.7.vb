@@ -121,9 +121,10 @@ Partial Public Class FrmBravaNixsMaster
                             ' of one code are matched separately. Grid rows with no saved match
                             ' keep their defaults.
                             For Each rowFillCol As DataRow In result.ToList()
-                                rowFillCol("status") = dtSelCodes.Rows(0).Item("status").ToString
-                                rowFillCol("opaque") = dtSelCodes.Rows(0).Item("opaque").ToString
-                                rowFillCol("size") = dtSelCodes.Rows(0).Item("size").ToString
+                                Dim matchRow As DataRow = dtSelCodes.AsEnumerable().First(Function(r) r("icpcode").Equals(rowFillCol("icpcode")) AndAlso r("metalsource").Equals(rowFillCol("metalsource")))
+                                rowFillCol("status") = matchRow.Item("status").ToString
+                                rowFillCol("opaque") = matchRow.Item("opaque").ToString
+                                rowFillCol("size") = matchRow.Item("size").ToString
                             Next
                             grConDerivativesMaster.DataSource = dtMaincodeGrid
                             CommonFunctions.FormatIssue(grVwDerivativesMast)
@@ -167,7 +168,7 @@ Partial Public Class FrmBravaNixsMaster
             If strMPage = "Edit" Then
                 If strFirm.EndsWith(",") Then
                     strSQLQuery = Main.getBravaNixsMast(CommonFunctions.strLDSchema, 6, "", "", strFirm.Substring(0, strFirm.Length - 1), CommonFunctions.strLoginUser)
-                    strSQLQuery = Main.getBravaNixsMast(CommonFunctions.strLDSchema, 6, "", "", strFirm, CommonFunctions.strLoginUser)
+                    strSQLQuery = Main.getBravaNixsMast(CommonFunctions.strLDSchema, 6, "", "", strFirm.Substring(0, strFirm.Length - 1), CommonFunctions.strLoginUser)
                 End If
             Else
                 If strSelBox <> "" Then
