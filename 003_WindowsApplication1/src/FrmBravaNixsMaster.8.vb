@@ -98,10 +98,9 @@ Partial Public Class FrmBravaNixsMaster
                     If funCallTypeDelete = gConstAdd Then
                         .Add("@FirmNumber#" & ChkCmbFirmName.EditValue & "~")
                     Else
-                        ' Only the first ticked firm is sent, with no trailing "~", for example
-                        ' "F000000001~F000000002~" gives "F000000001". If no firm is ticked, the
-                        ' string is empty, Substring throws, and the Catch handles it.
-                        .Add("@FirmNumber#" & strfirmNumber.Substring(0, 10))
+                        ' Every ticked firm is sent, each followed by "~", for example
+                        ' "F000000001~F000000002~".
+                        .Add("@FirmNumber#" & strfirmNumber)
                     End If
                     .Add("@CallType#" & funCallTypeDelete)
                     .Add("@CmDeleteCode#" & strCmDeleteCode)
