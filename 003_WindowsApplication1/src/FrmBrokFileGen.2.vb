@@ -242,18 +242,16 @@ Public Class FrmBrokFileGen
                     sw.Close()
                 End If
 
-                ' Uses the same filter as the file query and matches rows by client number.
+                ' Uses the same filter as the file query, so a client's pending request is not
+                ' marked with its passed one.
                 ' Matching rows get cFileGenerated = 'Y' and today's date with no time.
                 gcCommand = ""
                 gcCommand = gcCommand + "   Update tblstockbrokcldetails"
                 gcCommand = gcCommand + "      Set cFileGenerated = 'Y',dpostdate = Trunc(Sysdate)"
-                gcCommand = gcCommand + "    Where ncommonclientnumber in"
-                gcCommand = gcCommand + "          (Select tblstockbrokcldetails.ncommonclientnumber"
-                gcCommand = gcCommand + "             from tblstockbrokcldetails, Tblldcldetails"
-                gcCommand = gcCommand + "            Where cStatusFlag = 'Y'"
-                gcCommand = gcCommand + "              and Nvl(cFileGenerated, 'N') <> 'Y'"
-                gcCommand = gcCommand + "              and tblstockbrokcldetails.ncommonclientnumber ="
-                gcCommand = gcCommand + "                  Tblldcldetails.ncommonclientnumber)"
+                gcCommand = gcCommand + "    Where cStatusFlag = 'Y'"
+                gcCommand = gcCommand + "      and Nvl(cFileGenerated, 'N') <> 'Y'"
+                gcCommand = gcCommand + "      and ncommonclientnumber in"
+                gcCommand = gcCommand + "          (Select Tblldcldetails.ncommonclientnumber from Tblldcldetails)"
                 mcoutput = LD_Execute(gcCommand)
                 ' Failure is assumed only when the result has at least two characters and does not
                 ' start with "99".
