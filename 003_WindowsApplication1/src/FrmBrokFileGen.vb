@@ -53,7 +53,7 @@ Public Class FrmBrokFileGen
 
             grvwMain.Columns("BankName").Caption = "Bank Name"
             grvwMain.Columns("MemberCode").Caption = "Member Code"
-            grvwMain.Columns("LedgerCode").Caption = "Bank Account Number"
+            grvwMain.Columns("LedgerCode").Caption = "Ledger Code"
             grvwMain.Columns("BankAccountNo").Caption = "Bank Account Number"
             grvwMain.Columns("LedgerDesc").Caption = "Ledger Description"
             grvwMain.Columns("OptionCode").Width = 75
@@ -107,8 +107,11 @@ Public Class FrmBrokFileGen
                 Dim OutfilenameBuy As String = "BUY_" & TimeOfDay.ToString("HH.mm.ss") & "_.dat"
                 Dim OutfilenameSell As String = "SELL_" & TimeOfDay.ToString("HH.mm.ss") & "_.dat"
 
-                SaveFileDialog1.FileName = OutfilenameBuy
-                Dim result As DialogResult = SaveFileDialog1.ShowDialog()
+                Dim result As DialogResult = Windows.Forms.DialogResult.OK
+                If blnbuy = True Then
+                    SaveFileDialog1.FileName = OutfilenameBuy
+                    result = SaveFileDialog1.ShowDialog()
+                End If
 
                 ' Cancelling here stops the whole run: no file is written and the step 3 call is
                 ' never made.
