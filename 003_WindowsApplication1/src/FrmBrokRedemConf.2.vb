@@ -63,7 +63,7 @@ Partial Public Class FrmBrokRedemConf
             dtbTemp = New DataTable
             ' The user ID is trimmed and upper-cased before it is placed between the two query
             ' fragments.
-            strSQL = JobLanguages.Instance.GetLanguageResourcesByID("LB3666764") & Gbl_ReportParameter.ReportParamUserID.Trim().ToUpper() & JobLanguages.Instance.GetLanguageResourcesByID("LB4414")
+            strSQL = JobLanguages.Instance.GetLanguageResourcesByID("LB3666764") & Gbl_ReportParameter.ReportParamUserID.Trim().ToUpper().Replace("'", "''") & JobLanguages.Instance.GetLanguageResourcesByID("LB4414")
             If Gbl_GlobalScreen = LmResources.Language_Name.PortfolioRedemptInstruction Then
 
                 Gbl_ReportParameter.ReportParamMenuItemId = CStr(Rnd())
