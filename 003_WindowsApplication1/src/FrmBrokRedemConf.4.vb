@@ -29,14 +29,14 @@ Partial Public Class FrmBrokRedemConf
     Private STSNewApp As String
 
     ''' <summary>
-    ''' The style is decided by the focused row's CEK_KOMISI and then applied to whichever row is
-    ''' being painted (e.RowHandle). Handles 0 to 9, 12 and 13 get red strikeout text, and every
+    ''' The style is decided by the painted row's (e.RowHandle) CEK_KOMISI and then applied to that
+    ''' same row. Handles 0 to 9, 12 and 13 get red strikeout text, and every
     ''' other handle gets red text only.
     ''' </summary>
     Private Sub grvwMain_RowStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowStyleEventArgs) Handles grvwMain.RowStyle
-        ' A negative handle means no data row has focus, so nothing is restyled.
-        If grvwMain.FocusedRowHandle >= 0 Then
-            If grvwMain.GetRowCellValue(grvwMain.FocusedRowHandle, grvwMain.Columns("CEK_KOMISI")) = "1" Then
+        ' A negative handle is not a data row, so nothing is restyled.
+        If e.RowHandle >= 0 Then
+            If grvwMain.GetRowCellValue(e.RowHandle, grvwMain.Columns("CEK_KOMISI")) = "1" Then
                 Select Case e.RowHandle
 
                     Case 0 To 9, 12, 13
@@ -75,8 +75,11 @@ Partial Public Class FrmBrokRedemConf
                                 Dim as1 As System.Windows.Forms.DialogResult = XtraMessageBox.Show("NIK belum di isi")
                             End If
                             grvwMain.UnselectRow(grvwMain.FocusedRowHandle)
+                            Exit Sub
                         End If
                 End Select
+            Else
+                Exit Sub
             End If
 
             ' Approval is skipped for "A" and for rows already marked CEK_KOMISI = "1", so a
