@@ -15,8 +15,8 @@ Partial Public Class FrmBrokRedemConf
 #Region "Generate Brok Redem Confirm"
     ''' <summary>
     ''' Asks for confirmation, then fetches broker rows, writes the two export files and finally
-    ''' marks the report as generated. Any exception that reaches the outer Try ends the handler
-    ''' without a message.
+    ''' marks the report as generated. Any exception that reaches the outer Try is passed to
+    ''' HandleException.
     ''' </summary>
     Private Sub cmdGenerate_Click(sender As Object, e As EventArgs) Handles cmdGenerate.Click
         Try
@@ -69,6 +69,8 @@ Partial Public Class FrmBrokRedemConf
 
                 Dim arrstrData() As String
 
+                Try
+
                 ' Each broker row writes one line per comma-separated entry of brdeem, then one
                 ' per entry of brdeemdtl. For example, 3 and 2 entries with 4 rows give 20 lines.
                 ' An empty table leaves an empty file.
@@ -101,11 +103,14 @@ Partial Public Class FrmBrokRedemConf
                 Next
 
                 sw.Flush()
+                Finally
                 sw.Close()
+                End Try
 
                 ' The detail file repeats the header file's layout, but its second field comes
                 ' from a different column.
                 Dim swDetail As New StreamWriter(Application.StartupPath & ImoString(61106) & _filebrkrdeemdetail)
+                Try
 
                 For i As Integer = 0 To dtBrokRedem.Rows.Count - 1
                     arrstrData = brdeem.Split(","c)
@@ -134,7 +139,9 @@ Partial Public Class FrmBrokRedemConf
                 Next
 
                 swDetail.Flush()
+                Finally
                 swDetail.Close()
+                End Try
 
                 ' The report is only marked as generated after both files are closed, so a failure
                 ' while writing leaves it unmarked.
@@ -173,6 +180,7 @@ Partial Public Class FrmBrokRedemConf
             End If
 
         Catch ex As Exception
+            HandleException(ex, Nothing)
         End Try
     End Sub
 #End Region
