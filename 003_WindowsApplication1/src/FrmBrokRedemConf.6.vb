@@ -46,7 +46,7 @@ Partial Public Class FrmBrokRedemConf
 				strSQL &= "AND EXISTS "
 				strSQL &= "(SELECT 1 FROM "
 				strSQL &= "tbl_CompanyInfo WHERE tbl_CompanyInfo.Company = tbl_UserLogin.Branchname) "
-				strSQL &= "AND Branchname = '" & lcBranch.Trim().Replace("'", "''") & "';"
+				strSQL &= "AND Branchname = '" & lcBranch.Trim().Replace("'", "''") & "'"
 				strSQL &= ""
 
 				' The branch query is narrowed by form access only when strFormName is one of
@@ -60,6 +60,7 @@ Partial Public Class FrmBrokRedemConf
 						strSQL &= " AND EXISTS (SELECT 1 FROM Tbl_FormAcc WHERE Form = '" & FormName.frmDocument.ToString & "' AND Reg = tbl_UserLogin.Reguser)"
 
 				End Select
+				strSQL &= ";"
 			End If
 			'Modify 21072023 bug clazz log
 			If DLL.g_gDBdao = "CLAZZ" Then
@@ -81,6 +82,9 @@ Partial Public Class FrmBrokRedemConf
 					XtraMessageBox.Show("Err: User doesn't have an email", Me.Text)
 					Exit Sub
 				End If
+			Else
+				XtraMessageBox.Show("Err: " & errMess, Me.Text)
+				Exit Sub
 			End If
 			Dim addresMail As String
 			' This value may hold several addresses. The SMTP path splits it on commas, and the
@@ -102,7 +106,7 @@ Partial Public Class FrmBrokRedemConf
 			DTMail = LoginAuth.ReadData(strSQL, g_gUserID, g_gConnCCMDb, g_gDBServer(0), errMess, g_gDBdao)
 			Dim ccMess As String = String.Empty
 			' With no row, ccMess stays empty and no CC address is added.
-			If DTMail.Rows.Count > 0 Then
+			If DTMail IsNot Nothing AndAlso DTMail.Rows.Count > 0 Then
 				ccMess = DTMail.Rows(0)("Email")
 			End If
 			Dim oMsg As Object
@@ -167,10 +171,12 @@ Partial Public Class FrmBrokRedemConf
 					message.[To].Add(New System.Net.Mail.MailAddress(addresMail.Split(",")(lb_i)))
 				Next
 				message.IsBodyHtml = True
+				message.Body = message.Body.Replace(vbLf, "<br>")
 				If Not String.IsNullOrWhiteSpace(ccMess) Then
 					message.CC.Add(New MailAddress(ccMess))
 				End If
-				Dim smtpClient As New SmtpClient
+				Using message
+				Using smtpClient As New SmtpClient
 
 				smtpClient.Credentials = New System.Net.NetworkCredential(g_gSmtpUser, g_gSmtpPassword)
 				smtpClient.Host = g_gSmtpHost
@@ -178,6 +184,8 @@ Partial Public Class FrmBrokRedemConf
 				smtpClient.EnableSsl = g_gSmtpEnableSsl
 				smtpClient.Send(message)
 				Dim mailSent As Boolean = True
+				End Using
+				End Using
 			Else
 				Dim SelectedFile As String
 				Dim i As Integer
@@ -187,7 +195,7 @@ Partial Public Class FrmBrokRedemConf
 				' it. For example, "a@x;b@y" first takes "a@x" with i = 4, then starts at 5 and
 				' takes the rest, "b@y".
 				For i = 1 To Len(addresMail)
-					If InStr(i, addresMail, ",") > 0 Then
+					If InStr(i, addresMail, ",") > 0 AndAlso (InStr(i, addresMail, ";") = 0 OrElse InStr(i, addresMail, ",") < InStr(i, addresMail, ";")) Then
 						SelectedFile = Mid(addresMail, i, InStr(i, addresMail, ",") - i)
 						oRecip = oMsg.Recipients.Add(SelectedFile)
 						i = InStr(i, addresMail, ",")
