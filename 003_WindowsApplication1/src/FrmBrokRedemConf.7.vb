@@ -41,7 +41,8 @@ Partial Public Class FrmBrokRedemConf
                             vCount = dataops.DoUpdApplicationStatus(vLstKey, gv.gvDBName)
                         Catch ex As Exception
                             SaveLogFile(ex, Nothing)
-                            Exit Sub
+                            XtraMessageBox.Show("Application Reject Failed for Applicant ID : " & grvwMain.GetRowCellValue(vI, "APPL_ID"))
+                            Continue For
                         End Try
 
                         Dim vMsgB As String = String.Empty
