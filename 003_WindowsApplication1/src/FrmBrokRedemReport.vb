@@ -86,11 +86,11 @@ Public Class FrmBrokRedemReport
             StrSql += "and A.officeid = H.officeid "
             StrSql += "left outer join ACCOUNT F "
             StrSql += "on F.ACCOUNTID = A.INTERNALACCOUNTID "
-            StrSql += "and B.OFFICEID = A.OFFICEID "
+            StrSql += "and F.OFFICEID = A.OFFICEID "
             ' Only the date part of each picker is sent, as an eight-digit yyyyMMdd literal. Both
             ' bounds use this form.
             StrSql += "where  A.UPDATEDDATE >= '" & ddpFromdate.DateTime.ToString("yyyyMMdd") & "'"
-            StrSql += " and A.UPDATEDDATE  <= '" & ddpTodate.DateTime.ToString("yyyyMMdd") & "'"
+            StrSql += " and A.UPDATEDDATE  < '" & ddpTodate.DateTime.Date.AddDays(1).ToString("yyyyMMdd") & "'"
             StrSql += " "
             StrSql += " and A.TRANSACTIONTYPE in (3,4,7)"
             StrSql += " "
