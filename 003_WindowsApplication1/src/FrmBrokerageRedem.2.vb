@@ -83,9 +83,10 @@ Partial Public Class FrmBrokerageRedem
     End Sub
 
     Private Sub cTxtUccCode_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles cTxtUccCode.KeyDown
-        Dim mCommonSearch As New frmCommonSearch
+        Dim mCommonSearch As frmCommonSearch = Nothing
         Try
             If e.KeyCode = Keys.F2 Then
+                mCommonSearch = New frmCommonSearch
                 CCMMainUI.g_SearchType = CnstCommmonSearchAutoCodeCode2
                 Dim mylresult As DialogResult = mCommonSearch.ShowDialog(Me)
                 ' The shared search type is cleared after the dialog closes so it does not carry
@@ -104,6 +105,8 @@ Partial Public Class FrmBrokerageRedem
             End If
         Catch ex As Exception
             CCMMainUI.ShowError(ex, Nothing)
+        Finally
+            If mCommonSearch IsNot Nothing Then mCommonSearch.Dispose()
         End Try
     End Sub
 End Class
