@@ -121,7 +121,9 @@ Partial Public Class FrmBrokerageRedem
             jStatus = New LdSchil.LdShicl
             DSLimit = New DataSet
             DSLimit = jStatus.getLimitrequestdetails(m_dtUccCode.Rows(0).Item("cUccCode").ToString.Trim, m_dtUccCode.Rows(0).Item("runcode").ToString.Trim)
-            PanelControl1.Visible = PanelControl2.Visible = PanelControl3.Visible = PanelControl4.Visible
+            PanelControl3.Visible = PanelControl4.Visible
+            PanelControl2.Visible = PanelControl4.Visible
+            PanelControl1.Visible = PanelControl4.Visible
             cTxtBounceDate.Text = ""
 
             ' The result must contain tables named Table to Table4. An empty table leaves its
