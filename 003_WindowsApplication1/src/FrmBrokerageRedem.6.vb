@@ -39,6 +39,9 @@ Partial Public Class FrmBrokerageRedem
                     XtraMessageBox.Show("E_RECEIVER_MAIL" & Me.Text)
                     Exit Sub
                 End If
+            Else
+                XtraMessageBox.Show(lsErr)
+                Exit Sub
             End If
 
             ' Holds one or more addresses in a single field, split further down.
@@ -104,11 +107,12 @@ Partial Public Class FrmBrokerageRedem
 
             If gsEmailMode = "CDO" Then
                 objMail.From = New MailAddress(gsUserEmail)
-                ' This path splits only on commas. A semicolon-separated list reaches MailAddress
-                ' as one entry.
-                Dim myEmailTo() As String = lsEmailTo.Split(",")
+                ' This path splits on commas and semicolons, skipping empty entries.
+                Dim myEmailTo() As String = lsEmailTo.Split(New Char() {","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
                 For j As Integer = 0 To myEmailTo.Length - 1
-                    objMail.To.Add(New MailAddress(myEmailTo(j)))
+                    If Not String.IsNullOrWhiteSpace(myEmailTo(j)) Then
+                        objMail.To.Add(New MailAddress(myEmailTo(j).Trim))
+                    End If
                 Next
                 ' The user's address is copied only on the SMTP path. The Outlook branch adds the
                 ' broker addresses alone.
@@ -116,13 +120,17 @@ Partial Public Class FrmBrokerageRedem
                     objMail.CC.Add(New MailAddress(lsEmailCC))
                 End If
                 objMail.IsBodyHtml = True
+                objMail.Body = objMail.Body.Replace(vbLf, "<br>")
 
-                Dim smtpClient As SmtpClient = New SmtpClient()
-                smtpClient.Credentials = New System.Net.NetworkCredential(gsEmailLogin, gsEmailPassword)
-                smtpClient.Host = gsEmailSMTP
-                smtpClient.Port = giEmailPort
-                smtpClient.EnableSsl = gbEmailSsl
-                smtpClient.Send(objMail)
+                Using objMail
+                    Using smtpClient As SmtpClient = New SmtpClient()
+                        smtpClient.Credentials = New System.Net.NetworkCredential(gsEmailLogin, gsEmailPassword)
+                        smtpClient.Host = gsEmailSMTP
+                        smtpClient.Port = giEmailPort
+                        smtpClient.EnableSsl = gbEmailSsl
+                        smtpClient.Send(objMail)
+                    End Using
+                End Using
 
                 lbSent = True
             Else
@@ -130,13 +138,13 @@ Partial Public Class FrmBrokerageRedem
 
                 loOutLookItems = objMessage.Attachments
 
-                ' Walks the list by hand, accepting either comma or semicolon. Any comma left
-                ' ahead of i wins over a nearer semicolon. Setting i to the delimiter position
+                ' Walks the list by hand, accepting either comma or semicolon. The nearer of the
+                ' two delimiters ahead of i ends the item. Setting i to the delimiter position
                 ' lets Next step just past it. For "a@x,b@y": the first pass takes Mid(s,1,3) =
                 ' "a@x" and sets i = 4, then i = 5 finds no delimiter, so "b@y" is added and the
                 ' loop ends.
                 For i = 1 To Len(lsEmailTo)
-                    If InStr(i, lsEmailTo, ",", CompareMethod.Text) > 0 Then
+                    If InStr(i, lsEmailTo, ",", CompareMethod.Text) > 0 AndAlso (InStr(i, lsEmailTo, ";", CompareMethod.Text) = 0 OrElse InStr(i, lsEmailTo, ",", CompareMethod.Text) < InStr(i, lsEmailTo, ";", CompareMethod.Text)) Then
                         lsItem = Mid(lsEmailTo, i, InStr(i, lsEmailTo, ",", CompareMethod.Text) - i)
 
                         loRecipient = objMessage.Recipients.Add(lsItem)
